@@ -1,0 +1,198 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmClearClassSchedules
+    Inherits DRALENIA.BPDS.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+    Friend WithEvents lblServiceSite As System.Windows.Forms.Label
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents lblServiceSiteValue As System.Windows.Forms.Label
+    Friend WithEvents btnApply As System.Windows.Forms.Button
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+		Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmClearClassSchedules))
+		Me.lblServiceSite = New System.Windows.Forms.Label
+		Me.btnOK = New System.Windows.Forms.Button
+		Me.btnCancel = New System.Windows.Forms.Button
+		Me.lblServiceSiteValue = New System.Windows.Forms.Label
+		Me.btnApply = New System.Windows.Forms.Button
+		Me.CtlDaysSelection = New WIC.Windows.Calendar.ctlDaysSelection
+		Me.CtlWeeksSelection = New WIC.Windows.Calendar.ctlWeeksSelection
+		Me.Label1 = New System.Windows.Forms.Label
+		Me.cboResource = New System.Windows.Forms.ComboBox
+		Me.lblResource = New System.Windows.Forms.Label
+		Me.cboTopic = New System.Windows.Forms.ComboBox
+		Me.lblTopic = New System.Windows.Forms.Label
+		Me.CtlDateRange = New WIC.Windows.Common.ctlDateRange
+		Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
+		Me.SuspendLayout()
+		'
+		'lblServiceSite
+		'
+		Me.lblServiceSite.Location = New System.Drawing.Point(16, 8)
+		Me.lblServiceSite.Name = "lblServiceSite"
+		Me.lblServiceSite.Size = New System.Drawing.Size(36, 21)
+		Me.lblServiceSite.TabIndex = 0
+		Me.lblServiceSite.Text = "Clinic"
+		Me.lblServiceSite.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		'
+		'btnOK
+		'
+		Me.btnOK.FlatStyle = System.Windows.Forms.FlatStyle.System
+		Me.btnOK.Location = New System.Drawing.Point(200, 352)
+		Me.btnOK.Name = "btnOK"
+		Me.btnOK.TabIndex = 6
+		Me.btnOK.Text = "OK"
+		'
+		'btnCancel
+		'
+		Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+		Me.btnCancel.FlatStyle = System.Windows.Forms.FlatStyle.System
+		Me.btnCancel.Location = New System.Drawing.Point(280, 352)
+		Me.btnCancel.Name = "btnCancel"
+		Me.btnCancel.TabIndex = 7
+		Me.btnCancel.Text = "Cancel"
+		'
+		'lblServiceSiteValue
+		'
+		Me.lblServiceSiteValue.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.lblServiceSiteValue.Location = New System.Drawing.Point(60, 8)
+		Me.lblServiceSiteValue.Name = "lblServiceSiteValue"
+		Me.lblServiceSiteValue.Size = New System.Drawing.Size(376, 21)
+		Me.lblServiceSiteValue.TabIndex = 0
+		Me.lblServiceSiteValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+		'
+		'btnApply
+		'
+		Me.btnApply.FlatStyle = System.Windows.Forms.FlatStyle.System
+		Me.btnApply.Location = New System.Drawing.Point(360, 352)
+		Me.btnApply.Name = "btnApply"
+		Me.btnApply.TabIndex = 8
+		Me.btnApply.Text = "&Apply"
+		'
+		'CtlDaysSelection
+		'
+		Me.CtlDaysSelection.Location = New System.Drawing.Point(16, 252)
+		Me.CtlDaysSelection.Name = "CtlDaysSelection"
+		Me.CtlDaysSelection.Size = New System.Drawing.Size(416, 92)
+		Me.CtlDaysSelection.TabIndex = 5
+		'
+		'CtlWeeksSelection
+		'
+		Me.CtlWeeksSelection.Location = New System.Drawing.Point(16, 150)
+		Me.CtlWeeksSelection.Name = "CtlWeeksSelection"
+		Me.CtlWeeksSelection.Size = New System.Drawing.Size(416, 96)
+		Me.CtlWeeksSelection.TabIndex = 4
+		'
+		'Label1
+		'
+		Me.Label1.Location = New System.Drawing.Point(16, 120)
+		Me.Label1.Name = "Label1"
+		Me.Label1.Size = New System.Drawing.Size(60, 16)
+		Me.Label1.TabIndex = 35
+		Me.Label1.Text = "Apply from"
+		'
+		'cboResource
+		'
+		Me.cboResource.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+		Me.cboResource.Location = New System.Drawing.Point(84, 48)
+		Me.cboResource.Name = "cboResource"
+		Me.cboResource.Size = New System.Drawing.Size(168, 21)
+		Me.cboResource.TabIndex = 1
+		Me.cboResource.Tag = "Resource"
+		'
+		'lblResource
+		'
+		Me.lblResource.Location = New System.Drawing.Point(20, 48)
+		Me.lblResource.Name = "lblResource"
+		Me.lblResource.Size = New System.Drawing.Size(56, 21)
+		Me.lblResource.TabIndex = 36
+		Me.lblResource.Text = "Resource"
+		Me.lblResource.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		'
+		'cboTopic
+		'
+		Me.cboTopic.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+		Me.cboTopic.Location = New System.Drawing.Point(84, 80)
+		Me.cboTopic.Name = "cboTopic"
+		Me.cboTopic.Size = New System.Drawing.Size(168, 21)
+		Me.cboTopic.TabIndex = 2
+		Me.cboTopic.Tag = "Topic"
+		'
+		'lblTopic
+		'
+		Me.lblTopic.Location = New System.Drawing.Point(20, 80)
+		Me.lblTopic.Name = "lblTopic"
+		Me.lblTopic.Size = New System.Drawing.Size(56, 21)
+		Me.lblTopic.TabIndex = 38
+		Me.lblTopic.Text = "Topic"
+		Me.lblTopic.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		'
+		'CtlDateRange
+		'
+		Me.CtlDateRange.EndDate = New Date(2005, 10, 3, 0, 0, 0, 0)
+		Me.CtlDateRange.Location = New System.Drawing.Point(84, 116)
+		Me.CtlDateRange.Name = "CtlDateRange"
+		Me.CtlDateRange.Size = New System.Drawing.Size(212, 24)
+		Me.CtlDateRange.StartDate = New Date(2005, 10, 1, 0, 0, 0, 0)
+		Me.CtlDateRange.TabIndex = 3
+		'
+		'frmClearClassSchedules
+		'
+		Me.AcceptButton = Me.btnOK
+		Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+		Me.CancelButton = Me.btnCancel
+		Me.ClientSize = New System.Drawing.Size(446, 388)
+		Me.Controls.Add(Me.CtlDateRange)
+		Me.Controls.Add(Me.cboTopic)
+		Me.Controls.Add(Me.lblTopic)
+		Me.Controls.Add(Me.cboResource)
+		Me.Controls.Add(Me.lblResource)
+		Me.Controls.Add(Me.Label1)
+		Me.Controls.Add(Me.CtlWeeksSelection)
+		Me.Controls.Add(Me.CtlDaysSelection)
+		Me.Controls.Add(Me.lblServiceSiteValue)
+		Me.Controls.Add(Me.lblServiceSite)
+		Me.Controls.Add(Me.btnOK)
+		Me.Controls.Add(Me.btnCancel)
+		Me.Controls.Add(Me.btnApply)
+		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+		Me.HaloColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+		Me.HelpProvider1.SetHelpKeyword(Me, "CAS\Clear_Group_Education_Class_Schedules_SCREEN.htm")
+		Me.HelpProvider1.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.Topic)
+		Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+		Me.KeyPreview = True
+		Me.MaximizeBox = False
+		Me.MinimizeBox = False
+		Me.Name = "frmClearClassSchedules"
+		Me.HelpProvider1.SetShowHelp(Me, True)
+		Me.ShowInTaskbar = False
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+		Me.ResumeLayout(False)
+
+	End Sub
+    Friend WithEvents CtlDaysSelection As WIC.Windows.Calendar.ctlDaysSelection
+    Friend WithEvents CtlWeeksSelection As WIC.Windows.Calendar.ctlWeeksSelection
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cboResource As System.Windows.Forms.ComboBox
+    Friend WithEvents lblResource As System.Windows.Forms.Label
+    Friend WithEvents cboTopic As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTopic As System.Windows.Forms.Label
+    Friend WithEvents CtlDateRange As WIC.Windows.Common.ctlDateRange
+	Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+End Class

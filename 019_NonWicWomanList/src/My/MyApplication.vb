@@ -1,0 +1,7 @@
+Namespace My
+
+    Partial Friend Class MyApplication
+
+    End Class
+
+End Namespace

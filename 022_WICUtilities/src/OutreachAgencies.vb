@@ -1,0 +1,18 @@
+Imports DRALENIA.BPDS.Base
+Public Class OutreachAgencies
+    Inherits DRALENIA.BPDS.BusinessObjectCollection
+
+#Region "Indexors"
+
+    ''' <summary>
+    ''' Returns the element as OutreachAgency; any other element type throws InvalidCastException.
+    ''' </summary>
+    Default Public Overloads ReadOnly Property Item(ByVal index As Integer) As OutreachAgency
+        Get
+            Return CType(MyBase.Item(index), Object)
+        End Get
+    End Property
+
+#End Region
+
+End Class

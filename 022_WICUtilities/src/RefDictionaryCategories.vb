@@ -1,0 +1,19 @@
+Imports DRALENIA.BPDS.Base
+Public Class RefDictionaryCategories
+    Inherits DRALENIA.BPDS.BusinessObjectCollection
+
+#Region "Indexors"
+
+    ''' <summary>
+    ''' Returns the element as RefDictionaryCategory; any other element type throws
+    ''' InvalidCastException.
+    ''' </summary>
+    Default Public Overloads ReadOnly Property Item(ByVal index As Integer) As RefDictionaryCategory
+        Get
+            Return CType(MyBase.Item(index), Object)
+        End Get
+    End Property
+
+#End Region
+
+End Class

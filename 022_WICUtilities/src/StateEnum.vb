@@ -1,0 +1,6 @@
+''' <summary>
+''' Has no members, so it defines no values or behaviour.
+''' </summary>
+Public Class StateEnum
+
+End Class

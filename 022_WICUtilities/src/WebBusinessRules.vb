@@ -1,0 +1,34 @@
+Imports WIC.Utilities.dsReferenceDataTableAdapters
+
+Partial Public Class WebBusinessRules
+
+	Public Event NeedsSaved()
+	Const Yes As String = "Y"
+	Const No As String = "N"
+
+       Dim dtBusinessRules As dsReferenceData.STATEBUSINESSRULESDataTable
+
+
+	Public Function GetBusinessRuleBoolean(ByVal CategoryID As String) As Boolean
+		Return ConvertStringToBoolean(GetBusinessRuleValue(CategoryID))
+	End Function
+
+	''' <summary>
+	''' Accepts Y or N in any case, with surrounding spaces ignored. An empty or other value
+	''' throws, and Nothing fails at Trim.
+	''' </summary>
+	Private Shared Function ConvertStringToBoolean(ByVal flagYesNo As String) As Boolean
+		' this function is here (localized) just in case work is done on data entry conversion to boolean
+		' rather than simple Y/N entry
+
+		flagYesNo = flagYesNo.Trim.ToUpper
+		If flagYesNo = Yes Then
+			Return True
+		ElseIf flagYesNo = No Then
+			Return False
+		Else
+			Throw New Exception("Invalid Value")
+		End If
+	End Function
+
+End Class

@@ -1,0 +1,2 @@
+Partial Public Class dsGrantee
+End Class

@@ -1,0 +1,2 @@
+Partial Class dsBatchIssueOptions
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmParticipantList
+    Inherits DRALENIA.BPDS.Windows.Forms.Form
+
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
+    Friend WithEvents cboAgency As System.Windows.Forms.ComboBox
+    Friend WithEvents lblMI As System.Windows.Forms.Label
+    Friend WithEvents lblDOB As System.Windows.Forms.Label
+    Friend WithEvents lblAgency As System.Windows.Forms.Label
+    Friend WithEvents txtFirstName As System.Windows.Forms.TextBox
+    Friend WithEvents lblFirstName As System.Windows.Forms.Label
+    Friend WithEvents txtLastName As System.Windows.Forms.TextBox
+    Friend WithEvents miWaitList As System.Windows.Forms.MenuItem
+    Friend WithEvents miSystemOutputs As System.Windows.Forms.MenuItem
+    Friend WithEvents miDocuments As System.Windows.Forms.MenuItem
+    Friend WithEvents miSystemTools As System.Windows.Forms.MenuItem
+    Friend WithEvents miExit As System.Windows.Forms.MenuItem
+    Friend WithEvents miToggleOnsite As System.Windows.Forms.MenuItem
+    Friend WithEvents miInitialContact As System.Windows.Forms.MenuItem
+    Friend WithEvents miScreenHelp As System.Windows.Forms.MenuItem
+    Friend WithEvents miWicTopics As System.Windows.Forms.MenuItem
+    Friend WithEvents miAboutWic As System.Windows.Forms.MenuItem
+    Friend WithEvents umeStateWicID As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeHouseholdID As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents mnuParticipantList As System.Windows.Forms.MainMenu
+    Friend WithEvents miWorkwithOnsiteGroup As System.Windows.Forms.MenuItem
+    Friend WithEvents miViewAppointmentsforDate As System.Windows.Forms.MenuItem
+    Friend WithEvents miRescheduleBlockofAppointments As System.Windows.Forms.MenuItem
+    Friend WithEvents miViewParticipantTransferHistory As System.Windows.Forms.MenuItem
+    Friend WithEvents miBreastfeedingCounselorBreastpumpIssuanceHistory As System.Windows.Forms.MenuItem
+    Friend WithEvents tbParticipantList As System.Windows.Forms.ToolBar
+    Friend WithEvents tbbManageWaitingList As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbbSystemOutputs As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbbSystemTools As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbbExit As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbbToggleParticipantOnsite As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbbCreateNewMember As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbbCreateNewHousehold As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbbOpenParticipantFolder As System.Windows.Forms.ToolBarButton
+    Friend WithEvents sbParticipantList As System.Windows.Forms.StatusBar
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents grpDemographics As WIC.Windows.Common.GroupBox
+    Friend WithEvents lblLastName As System.Windows.Forms.Label
+    Friend WithEvents grpWheretoSearch As WIC.Windows.Common.GroupBox
+    Friend WithEvents btnShowHideDetails As System.Windows.Forms.Button
+    Friend WithEvents grpStateWicID As WIC.Windows.Common.GroupBox
+    Friend WithEvents grpHouseholdID As WIC.Windows.Common.GroupBox
+    Friend WithEvents radDemographics As System.Windows.Forms.RadioButton
+    Friend WithEvents radStateWicID As System.Windows.Forms.RadioButton
+    Friend WithEvents radHouseholdID As System.Windows.Forms.RadioButton
+    Friend WithEvents radStatewide As System.Windows.Forms.RadioButton
+    Friend WithEvents radLocal As System.Windows.Forms.RadioButton
+    Friend WithEvents radAgency As System.Windows.Forms.RadioButton
+    Friend WithEvents radOnSite As System.Windows.Forms.RadioButton
+    Friend WithEvents mnuFile As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuPartList As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuActivities As System.Windows.Forms.MenuItem
+End Class

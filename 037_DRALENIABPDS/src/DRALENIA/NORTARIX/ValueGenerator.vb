@@ -1,0 +1,83 @@
+Imports DRALENIA.BPDS
+Namespace Global.DRALENIA.NORTARIX
+Public Class ValueGenerator
+
+#Region "Variable Declaration"
+
+    ''' <summary>
+    ''' Until set, this is Insert and mValueBy is StoredProcedure, the zero members of their enums.
+    ''' </summary>
+    Private mValueOn As Mode
+    Private mValueBy As Method
+    Private mValueFunction As String
+    ''' <summary>
+    ''' Created here so Parameters is not Nothing unless the setter assigns Nothing. ListDictionary
+    ''' keys are unique and it is meant for few entries.
+    ''' </summary>
+    Private mParameters As New System.Collections.Specialized.ListDictionary
+    Private mOutputPropertyName As String
+
+#End Region
+
+#Region "Property Declaration"
+
+    Public Property OutputPropertyName() As String
+        Get
+            Return mOutputPropertyName
+        End Get
+        Set(ByVal value As String)
+            mOutputPropertyName = value
+        End Set
+    End Property
+    Public Property Parameters() As System.Collections.Specialized.ListDictionary
+        Get
+            Return mParameters
+        End Get
+        Set(ByVal value As System.Collections.Specialized.ListDictionary)
+            mParameters = value
+        End Set
+    End Property
+    Public Property [By]() As Method
+        Get
+            Return mValueBy
+        End Get
+        Set(ByVal value As Method)
+            mValueBy = value
+        End Set
+    End Property
+    Public Property [Function]() As String
+        Get
+            Return mValueFunction
+        End Get
+        Set(ByVal value As String)
+            mValueFunction = value
+        End Set
+    End Property
+    Public Property [On]() As Mode
+        Get
+            Return mValueOn
+        End Get
+        Set(ByVal value As Mode)
+            mValueOn = value
+        End Set
+    End Property
+
+#End Region
+
+#Region "Enumerations"
+    Public Enum Mode
+        Insert
+        Update
+        ''' <summary>
+        ''' Not a flag combination: Insert Or Update gives 1 (Update), not 2, so compare against
+        ''' this member directly.
+        ''' </summary>
+        InsertandUpdate
+    End Enum
+    Public Enum Method
+        StoredProcedure
+        ClientFunction
+    End Enum
+#End Region
+End Class
+End Namespace

@@ -1,0 +1,26 @@
+<Serializable()> _
+Public Class Rules
+    Inherits ArrayList
+
+    Default Public Shadows Property Item(ByVal index As Integer) As Rule
+        Get
+            Return CType(MyBase.Item(index), Rule)
+        End Get
+        Set(ByVal Value As Rule)
+            MyBase.Item(index) = Value
+        End Set
+    End Property
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub Add(ByVal r As Rule)
+        MyBase.Add(r)
+    End Sub
+
+    Public Sub Add(ByVal level As Rule.LevelTypeEnum, ByVal message As String, Optional ByVal errorCode As String = "", Optional ByVal propertyName As String = "")
+        Add(New Rule(level, message, errorCode, propertyName))
+    End Sub
+
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' Picks which peer counselor report to run: breastfeeding contacts or prenatal contacts.
+''' </summary>
+Public Enum PeerCounselorContactReportTypeEnum
+	BreastfeedingContact = 0
+	PrenatalContact = 1
+End Enum

@@ -1,0 +1,2 @@
+Partial Class dsBreastPumpIssuance
+End Class

@@ -1,0 +1,265 @@
+Imports DRALENIA.BPDS
+Imports DRALENIA.BPDS.Util
+
+
+''' <summary>
+''' One row comparing a service site's assigned caseload with its reported counts. It has the
+''' same shape as the enrolled record, but status and priority group are held as Code and Desc
+''' pairs.
+''' </summary>
+Public Class CaseloadAssignedCompReportedListItem
+
+    Inherits CaseloadAssignedBase
+
+#Region "Variables"
+
+    ''' <summary>
+    ''' Int32 figures start at zero, so a row that was never loaded reads as an empty caseload.
+    ''' </summary>
+    Dim mAssignedCaseload As Int32
+    Dim mAssignedCaseloadSts As Int32
+
+    ''' <summary>
+    ''' Each code has its own description field. Nothing here keeps the two in step, so set them
+    ''' together.
+    ''' </summary>
+    Dim mPostPartumStatusCode As String
+    Dim mPostPartumStatusDesc As String
+    Dim mPriorityGroupCode As String
+    Dim mPriorityGroupDesc As String
+
+    ''' <summary>
+    ''' There is one count per month in twelve separate fields. Code that walks the months must
+    ''' name each CLCount property in turn.
+    ''' </summary>
+    Dim mCLCount1 As Int32
+    Dim mCLCount2 As Int32
+    Dim mCLCount3 As Int32
+    Dim mCLCount4 As Int32
+    Dim mCLCount5 As Int32
+    Dim mCLCount6 As Int32
+    Dim mCLCount7 As Int32
+    Dim mCLCount8 As Int32
+    Dim mCLCount9 As Int32
+    Dim mCLCount10 As Int32
+    Dim mCLCount11 As Int32
+    Dim mCLCount12 As Int32
+    Dim mCLCount As Int32
+
+
+#End Region
+
+#Region "Properties"
+
+
+    Public Property AssignedCaseload() As Int32
+        Get
+            Return mAssignedCaseload
+        End Get
+        Set(ByVal Value As Int32)
+            mAssignedCaseload = Value
+        End Set
+    End Property
+
+    Public Property AssignedCaseloadSts() As Int32
+        Get
+            Return mAssignedCaseloadSts
+        End Get
+        Set(ByVal Value As Int32)
+            mAssignedCaseloadSts = Value
+        End Set
+    End Property
+
+
+    Public Property PostPartumStatusCode() As String
+        Get
+            Return mPostPartumStatusCode
+        End Get
+        Set(ByVal Value As String)
+            mPostPartumStatusCode = Value
+        End Set
+    End Property
+
+    Public Property PostPartumStatusDesc() As String
+        Get
+            Return mPostPartumStatusDesc
+        End Get
+        Set(ByVal Value As String)
+            mPostPartumStatusDesc = Value
+        End Set
+    End Property
+
+    Public Property PriorityGroupCode() As String
+        Get
+            Return mPriorityGroupCode
+        End Get
+        Set(ByVal Value As String)
+            mPriorityGroupCode = Value
+        End Set
+    End Property
+
+    Public Property PriorityGroupDesc() As String
+        Get
+            Return mPriorityGroupDesc
+        End Get
+        Set(ByVal Value As String)
+            mPriorityGroupDesc = Value
+        End Set
+    End Property
+
+
+    Public Property CLCount1() As Int32
+        Get
+            Return mCLCount1
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount1 = Value
+        End Set
+    End Property
+
+    Public Property CLCount2() As Int32
+        Get
+            Return mCLCount2
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount2 = Value
+        End Set
+    End Property
+
+    Public Property CLCount3() As Int32
+        Get
+            Return mCLCount3
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount3 = Value
+        End Set
+    End Property
+
+    Public Property CLCount4() As Int32
+        Get
+            Return mCLCount4
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount4 = Value
+        End Set
+    End Property
+
+    Public Property CLCount5() As Int32
+        Get
+            Return mCLCount5
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount5 = Value
+        End Set
+    End Property
+
+    Public Property CLCount6() As Int32
+        Get
+            Return mCLCount6
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount6 = Value
+        End Set
+    End Property
+
+    Public Property CLCount7() As Int32
+        Get
+            Return mCLCount7
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount7 = Value
+        End Set
+    End Property
+
+    Public Property CLCount8() As Int32
+        Get
+            Return mCLCount8
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount8 = Value
+        End Set
+    End Property
+
+    Public Property CLCount9() As Int32
+        Get
+            Return mCLCount9
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount9 = Value
+        End Set
+    End Property
+
+    Public Property CLCount10() As Int32
+        Get
+            Return mCLCount10
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount10 = Value
+        End Set
+    End Property
+
+    Public Property CLCount11() As Int32
+        Get
+            Return mCLCount11
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount11 = Value
+        End Set
+    End Property
+
+    Public Property CLCount12() As Int32
+        Get
+            Return mCLCount12
+        End Get
+        Set(ByVal Value As Int32)
+            mCLCount12 = Value
+        End Set
+    End Property
+
+#End Region
+
+#Region "Constructors"
+
+    Public Sub New()
+        ' The base part is built first so that FieldMappings and FieldValues exist before
+        ' InitObject writes to them.
+        MyBase.New()
+        InitObject()
+    End Sub
+
+    Protected Overrides Sub InitObject()
+
+        ' The mappings must be assigned before FieldValues.Load, which is given them.
+        ' Reversing the two lines would load the values with the mappings the base already
+        ' held.
+        MyBase.FieldMappings = Mapping.CaseloadAssignedCompReportedListItemMapping.GetMappings
+        MyBase.FieldValues.Load(MyBase.FieldMappings)
+
+        mAssignedCaseload = 0
+        mAssignedCaseloadSts = 0
+
+        ' Strings start as "" instead of Nothing, so a fresh row gives an empty value to
+        ' comparisons and display.
+        mPostPartumStatusCode = ""
+        mPostPartumStatusDesc = ""
+
+        mPriorityGroupCode = ""
+        mPriorityGroupDesc = ""
+
+        mCLCount = 0
+
+    End Sub
+
+#End Region
+
+#Region "Public Methods"
+
+    Public Overrides Sub Verify()
+
+
+    End Sub
+
+
+#End Region
+
+End Class

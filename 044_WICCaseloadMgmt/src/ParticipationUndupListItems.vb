@@ -1,0 +1,22 @@
+Public Class ParticipationUndupListItems
+    Inherits DRALENIA.BPDS.BusinessObjectCollection
+
+    ''' <summary>
+    ''' Creates a new <see cref="ParticipationUndupListItems"/>.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    ''' <summary>
+    ''' Gets the <see cref="ParticipationUndupListItem"/> at 
+    ''' the specified location.
+    ''' </summary>
+    Public Default Overloads ReadOnly Property Item(ByVal index As Integer) As ParticipationUndupListItem
+        Get
+            ' CType only casts the stored element, so an element of another type makes this throw
+            ' InvalidCastException.
+            Return CType(MyBase.Item(index), ParticipationUndupListItem)
+        End Get
+    End Property
+End Class

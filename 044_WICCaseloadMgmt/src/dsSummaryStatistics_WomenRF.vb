@@ -1,0 +1,2 @@
+Partial Class dsSummaryStatistics_WomenRF
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmMidCertificationAssessmentGuidedScript
+    Inherits DRALENIA.BPDS.Windows.Forms.Form
+
+    Friend WithEvents picHealthInformation As System.Windows.Forms.PictureBox
+    Friend WithEvents picHWB As System.Windows.Forms.PictureBox
+    Friend WithEvents picImmunization As System.Windows.Forms.PictureBox
+    Friend WithEvents picDietIntake As System.Windows.Forms.PictureBox
+    Friend WithEvents picRiskfactors As System.Windows.Forms.PictureBox
+    Friend WithEvents picCPAFollowup As System.Windows.Forms.PictureBox
+    Friend WithEvents picSoapNote As System.Windows.Forms.PictureBox
+    Friend WithEvents picFoodPrescription As System.Windows.Forms.PictureBox
+    Friend WithEvents picNutritionEducation As System.Windows.Forms.PictureBox
+    Friend WithEvents picReferrals As System.Windows.Forms.PictureBox
+    Friend WithEvents miFile As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
+    Friend WithEvents miMidCertificationAssessment As System.Windows.Forms.MenuItem
+    Friend WithEvents miDemographics As System.Windows.Forms.MenuItem
+    Friend WithEvents miActivities As System.Windows.Forms.MenuItem
+    Friend WithEvents miManageAlerts As System.Windows.Forms.MenuItem
+    Friend WithEvents miManageNotes As System.Windows.Forms.MenuItem
+    Friend WithEvents miHealthInformation As System.Windows.Forms.MenuItem
+    Friend WithEvents miHWB As System.Windows.Forms.MenuItem
+    Friend WithEvents miImmunizations As System.Windows.Forms.MenuItem
+    Friend WithEvents miDietIntake As System.Windows.Forms.MenuItem
+    Friend WithEvents miRiskFactors As System.Windows.Forms.MenuItem
+    Friend WithEvents miReferrals As System.Windows.Forms.MenuItem
+    Friend WithEvents miNutritionEdu As System.Windows.Forms.MenuItem
+    Friend WithEvents miFoodPrescription As System.Windows.Forms.MenuItem
+    Friend WithEvents miCreateSoapNote As System.Windows.Forms.MenuItem
+    Friend WithEvents miCPAFollowup As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem14 As System.Windows.Forms.MenuItem
+    Friend WithEvents miEndCert As System.Windows.Forms.MenuItem
+    Friend WithEvents miCloseCert As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem18 As System.Windows.Forms.MenuItem
+    Friend WithEvents miHelp As System.Windows.Forms.MenuItem
+    Friend WithEvents miHelpOnScreen As System.Windows.Forms.MenuItem
+    Friend WithEvents miWicHelpTopics As System.Windows.Forms.MenuItem
+    Friend WithEvents miAboutWic As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCertGuidedScript As System.Windows.Forms.MainMenu
+    Friend WithEvents dgRiskFactors As WIC.Windows.Common.DataGrid
+    Friend WithEvents datagridTextBoxColumn1 As WIC.Windows.Common.DataGridTextColumn
+    Friend WithEvents datagridTextBoxColumn2 As WIC.Windows.Common.DataGridTextColumn
+    Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Friend WithEvents picEBTHouseholdDemo As System.Windows.Forms.PictureBox
+    Friend WithEvents lnkEBTHouseholdDemo As System.Windows.Forms.LinkLabel
+    Friend WithEvents tbManage As System.Windows.Forms.ToolBar
+    Friend WithEvents tbbManageAlerts As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbbManageNotes As System.Windows.Forms.ToolBarButton
+    Friend WithEvents miExit As System.Windows.Forms.MenuItem
+    Friend WithEvents lnkVENA As System.Windows.Forms.LinkLabel
+End Class

@@ -1,0 +1,15 @@
+Imports System.Web
+
+Imports DRALENIA.BPDS.DataAccess
+Imports DRALENIA.BPDS.DataAccess.SQLServer
+Imports DRALENIA.BPDS.Logging
+Imports DRALENIA.BPDS.Utility
+Imports DRALENIA.BPDS.ValueGenerator
+Imports RALRIVEL.Common.Mapping
+
+
+Namespace RALRIVEL.Common
+Public Class InterviewManager
+
+End Class
+End Namespace

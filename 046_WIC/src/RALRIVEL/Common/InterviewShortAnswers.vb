@@ -1,0 +1,19 @@
+Namespace RALRIVEL.Common
+<Serializable()> _
+Public Class InterviewShortAnswers
+	Inherits DRALENIA.BPDS.BusinessObjectCollection
+
+	''' <summary>
+	''' Casts the stored item, so an item of another type throws InvalidCastException on read.
+	''' </summary>
+	Default Public Overridable Overloads Property Item(ByVal index As Integer) As InterviewShortAnswer
+		Get
+			Return CType(MyBase.Item(index), InterviewShortAnswer)
+		End Get
+		Set(ByVal Value As InterviewShortAnswer)
+			MyBase.Item(index) = Value
+		End Set
+	End Property
+
+End Class
+End Namespace

@@ -1,0 +1,202 @@
+Namespace WIC.Common
+
+''' <summary>
+''' represent various clinic statuses. In addition it also shows whether status is a result
+''' or a remote request failure.
+''' </summary>
+''' <datecreated>23 Jun 2007</datecreated>
+''' <dateupdated>23 Jun 2007</dateupdated>
+Public Enum ClinicStatusWithLocks
+    ''' <summary>
+    ''' Numbering starts at 1, so the default value 0 is not a member.
+    ''' </summary>
+    Online = 1
+    OfflineLocal = 2
+    OfflineRemote = 3
+    CheckedOutLocal = 4
+    CheckedOutRemote = 5
+    NotStateButMIMETONotAvailable = 6
+    NotLocalButStateServerNotAvailable = 7
+    NeitherServerAvailable = 8
+End Enum
+
+<Serializable()> _
+Public Enum ClinicStatusTypeEnum
+    ''' <summary>
+    ''' Offline is the first member and so takes the default value 0.
+    ''' </summary>
+    Offline
+    Online
+    CheckoutInProgress
+End Enum
+
+<Serializable()> _
+Public Enum EventTypeEnum
+    DataSyncCheckIn
+    DataSyncCheckOut
+End Enum
+
+<Serializable()> _
+Public Enum CallingModuleTypeEnum
+    cmtClinic
+    cmtFinancial
+    cmtCAS
+    cmtSO
+    cmtAA
+End Enum
+
+<Serializable()> _
+Public Enum MonthFrequencyEnum
+    ''' <summary>
+    ''' Numbering starts at 1, so the default value 0 is not a member.
+    ''' </summary>
+    TwoMonths = 1
+    FourMonths = 2
+    AllMonths = 3
+End Enum
+
+Public Enum InvokedFromTypeEnum
+    UserInterface
+    EndOfMonthProcess
+End Enum
+
+Public Enum SQLDBTypeEnum
+    ftString
+    ftDate
+    ftLong
+    ftInteger
+    ftSingle
+    ftDouble
+    ftCurrency
+End Enum
+
+Public Enum StateOfficeReportEnum
+    Agency = 0
+    State = 1
+    Clinic = 2
+    All = 3
+    Grantee = 4
+    FoodCenter = 5
+End Enum
+
+''' <summary>
+''' Lost is 0, so an unassigned value reads as Lost.
+''' </summary>
+Public Enum ReprintReasonEnum
+    Lost = 0
+    Stolen = 1
+End Enum
+
+<Serializable()> _
+Public Enum ParticipationSelectionCriteriaEnum
+    None
+    EnrolledForLastMonth
+    ParticipatingForLastMonth
+    Enrolled
+    Participating
+End Enum
+
+<Serializable()> _
+Public Enum EmailRecipientTypeEnum
+    SendTo
+    CarbonCopy
+    BlindCarbonCopy
+End Enum
+
+<Serializable()> _
+Public Enum EMailPriorityTypeEnum
+    Low
+    Normal
+    High
+End Enum
+
+Public Enum ModeEnum
+    [Void]
+    LostStolen
+    CustodyChange
+End Enum
+
+''' <summary>
+''' brprReplaced has no explicit value and follows the previous member, so it is 4.
+''' </summary>
+Public Enum BenefitsRePrintReasonEnum
+    brprOriginalIssuance = 0
+    brprVoided = 1
+    brprLostStolen = 2
+    brprCustodyChange = 3
+    brprReplaced
+End Enum
+
+''' <summary>
+''' Values are implicit, with None as 0. Inserting or reordering a member changes the number of
+''' every member after it.
+''' </summary>
+Public Enum CrystalReportTypeEnum
+    None
+    Clinic_GroupClassRoster
+    Clinic_SpecialFormula
+    Clinic_SpecialFormulaExpirationDate
+    Clinic_MedicalPrescriptionNonFormula
+    Clinic_MedicalPrescriptionNonFormulaExpirationDate
+
+    CAS_SpecialFormula
+    CAS_SpecialFormulaExpirationDate
+    CAS_MedicalPrescriptionNonFormula
+    CAS_MedicalPrescriptionNonFormulaExpirationDate
+
+    SO_SpecialFormula
+    SO_SpecialFormulaExpirationDate
+    SO_MedicalPrescriptionNonFormula
+    SO_MedicalPrescriptionNonFormulaExpirationDate
+
+    Clinic_MidCertificationAssessment
+    CAS_MidCertificationAssessment
+    SO_MidCertificationAssessment
+
+    Clinic_StaffActivity
+    CAS_StaffActivity
+    SO_StaffActivity
+
+    Clinic_FoodInstrumentFiscalRedemption
+    CAS_FoodInstrumentFiscalRedemption
+    SO_FoodInstrumentFiscalRedemption
+    FIN_FoodInstrumentFiscalRedemption
+
+    Clinic_ReportedParticipationList
+    CAS_ReportedParticipationList
+    SO_ReportedParticipationList
+
+    DD_FoodCenterFoodDistributionReport
+    DD_AgencyFoodDistributionReport
+    DD_StateFoodDistributionReport
+
+    Clinic_ParticipationVsMonthlyEnrollment
+    CAS_ParticipationVsMonthlyEnrollment
+    SO_ParticipationVsMonthlyEnrollment
+
+    Clinic_WicParticipationPerFNS798
+    CAS_WicParticipationPerFNS798
+    SO_WicParticipationPerFNS798
+    SO_StatewideEducationReport
+    SO_NutritionalRiskFactorsAtCertificationByCategory
+
+    SO_InitialContactReport
+    CAS_InitialContactReport
+    Clinic_InitialContactReport
+
+    CAS_BreastfeedingInitiationReport
+    Clinic_BreastfeedingInitiationReport
+    SO_BreastfeedingInitiationReport
+    Clinic_NoShowAppointment
+
+End Enum
+
+Public Enum SqlExceptionNumberEnum
+    ''' <summary>
+    ''' These match SQL Server error numbers: 2627 is a PRIMARY KEY or UNIQUE constraint violation,
+    ''' and 50000 is what RAISERROR reports for an ad hoc message string.
+    ''' </summary>
+    PrimaryKeyViolation = 2627
+    CustomMessage = 50000
+End Enum
+End Namespace

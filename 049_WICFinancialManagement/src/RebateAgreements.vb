@@ -1,0 +1,30 @@
+#Region "Namespaces"
+Imports System.ComponentModel
+Imports DRALENIA.BPDS
+Imports DRALENIA.BPDS.Rule
+Imports WIC.Common
+#End Region
+
+''' <summary>
+''' Typed collection of RebateAgreement objects built on BusinessObjectCollection.
+''' </summary>
+Public Class RebateAgreements
+    Inherits BusinessObjectCollection
+
+#Region "Constructors"
+
+#End Region
+
+#Region "Properties"
+    ''' <summary>
+    ''' Shadows the base indexer. An element of another type throws InvalidCastException at the
+    ''' CType.
+    ''' </summary>
+    Default Public Shadows ReadOnly Property Item(ByVal index As Integer) As RebateAgreement
+        Get
+            Return CType(MyBase.Item(index), RebateAgreement)
+        End Get
+    End Property
+#End Region
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class dsFIRejectedForPayment
+
+
+End Class

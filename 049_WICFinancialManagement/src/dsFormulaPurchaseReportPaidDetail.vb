@@ -1,0 +1,2 @@
+Partial Class dsFormulaPurchaseReportPaidDetail
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class dsYearToDateParticipationOutlays
+
+
+End Class

@@ -1,0 +1,11 @@
+Public Enum FIDispositionSearchByTypeEnum As Integer
+    ''' <summary>
+    ''' Members are numbered from 0, CheckNumber 0 to PAN 4. Reordering them changes their integer
+    ''' values.
+    ''' </summary>
+    CheckNumber
+    HouseholdId
+    StateWicId
+    VendorId
+    PAN
+End Enum

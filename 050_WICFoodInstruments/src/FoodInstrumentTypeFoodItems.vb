@@ -1,0 +1,16 @@
+Imports DRALENIA.BPDS
+Imports DRALENIA.BPDS.Base
+
+''' <summary>
+''' Typed indexer over BusinessObjectCollection; elements of another type throw
+''' InvalidCastException.
+''' </summary>
+Public Class FoodInstrumentTypeFoodItems
+	Inherits BusinessObjectCollection
+
+	Default Public Overloads ReadOnly Property Item(ByVal index As Int32) As FoodInstrumentTypeFoodItem
+		Get
+			Return CType(MyBase.Item(index), FoodInstrumentTypeFoodItem)
+		End Get
+	End Property
+End Class

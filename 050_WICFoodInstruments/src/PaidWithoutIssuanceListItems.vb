@@ -1,0 +1,22 @@
+Public Class PaidWithoutIssuanceListItems
+    Inherits DRALENIA.BPDS.BusinessObjectCollection
+
+#Region " Public Instance Constructors "
+    Public Sub New()
+        MyBase.New()
+    End Sub
+#End Region
+
+#Region " Public Instance Properties "
+
+    Default Public ReadOnly Property Item(ByVal index As Integer) As PaidWithoutIssuanceListItem
+        Get
+            ' Throws InvalidCastException if the stored entry is not a
+            ' PaidWithoutIssuanceListItem.
+            Return CType(MyBase.Item(index), PaidWithoutIssuanceListItem)
+        End Get
+    End Property
+#End Region
+
+
+End Class

@@ -1,0 +1,2 @@
+Partial Class dsNationalUPCFile
+End Class

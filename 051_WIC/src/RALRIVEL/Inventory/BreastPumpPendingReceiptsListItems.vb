@@ -1,0 +1,37 @@
+Imports DRALENIA.BPDS
+
+
+Namespace RALRIVEL.Inventory
+	''' <summary>
+	''' Typed collection of pending-receipt rows.
+	''' </summary>
+	Public Class BreastPumpPendingReceiptsListItems
+		Inherits BusinessObjectCollection
+
+
+#Region "Constructor"
+
+		Public Sub New()
+			MyBase.New()
+
+		End Sub
+
+#End Region
+
+#Region "Properties"
+
+		''' <summary>
+		''' DirectCast throws InvalidCastException for an element of any other type.
+		''' </summary>
+		Default Public Shadows ReadOnly Property Item(ByVal index As Integer) As BreastPumpPendingReceiptsListItem
+			Get
+				Return DirectCast(MyBase.Item(index), BreastPumpPendingReceiptsListItem)
+			End Get
+
+		End Property
+
+#End Region
+
+	End Class
+
+End Namespace

@@ -1,0 +1,33 @@
+Imports DRALENIA.BPDS
+
+Namespace RALRIVEL.Inventory
+    ''' <summary>
+    ''' Typed collection of InventoryConsigned records, with the same element type as
+    ''' InventoriesConsigned.
+    ''' </summary>
+    Public Class InventoryConsignedItems
+        Inherits BusinessObjectCollection
+
+#Region "Constructor"
+
+        Public Sub New()
+            MyBase.New()
+
+        End Sub
+
+#End Region
+
+    ''' <summary>
+    ''' DirectCast throws InvalidCastException for an element of any other type.
+    ''' </summary>
+    Default Public Shadows ReadOnly Property Item(ByVal index As Integer) As InventoryConsigned
+        Get
+            Return DirectCast(MyBase.Item(index), InventoryConsigned)
+        End Get
+
+    End Property
+
+
+    End Class
+
+End Namespace

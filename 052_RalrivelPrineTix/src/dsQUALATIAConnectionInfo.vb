@@ -1,0 +1,2 @@
+Partial Class dsQUALATIAConnectionInfo
+End Class

@@ -1,0 +1,8 @@
+Namespace ParticipantServices
+    
+    Partial Public Class ParticipantServices
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+        
+    End Class
+    
+End Namespace

@@ -1,0 +1,12 @@
+Imports System.Web.Services
+Imports System.Web.Services.Protocols
+Imports System.Xml.Serialization
+
+Namespace VendorServices
+
+    Partial Public Class VendorServices
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+
+    End Class
+
+End Namespace

@@ -1,0 +1,43 @@
+''' <summary>
+''' Collection of Postpartums
+''' </summary>
+''' <remarks></remarks>
+Public Class Postpartums
+    Inherits DRALENIA.BPDS.BusinessObjectCollection
+
+#Region "Properties"
+
+    ''' <summary>
+    ''' Used for indexing the Postpartums collection
+    ''' </summary>
+    ''' <param name="index"></param>
+    ''' <value>Postpartum object</value>
+    ''' <returns>Postpartum object</returns>
+    ''' <remarks></remarks>
+    Default Public Overloads Property Item(ByVal index As Integer) As Postpartum
+        Get
+            Return CType(Me.List(index), Postpartum)
+        End Get
+        Set(ByVal Value As Postpartum)
+            Me.List(index) = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Returns the entry with the newest CreateDate, or Nothing when the collection is empty.
+    ''' </summary>
+    Public ReadOnly Property LatestPostPartum() As Postpartum
+        Get
+            ' Index 0 is the latest only because of this descending sort, which runs on every read
+            ' and reorders the list.
+            Sort("CreateDate", DRALENIA.BPDS.DataAccess.SortDirection.Descending)
+
+            If Me.Count > 0 Then
+                Return Me.Item(0)
+            End If
+            Return Nothing
+        End Get
+    End Property
+#End Region
+
+End Class

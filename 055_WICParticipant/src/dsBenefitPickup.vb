@@ -1,0 +1,2 @@
+Partial Class dsBenefitPickup
+End Class

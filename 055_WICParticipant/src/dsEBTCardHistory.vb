@@ -1,0 +1,6 @@
+Partial Class dsEBTCardHistory
+    Partial Class CardHistoryDataTable
+
+    End Class
+
+End Class

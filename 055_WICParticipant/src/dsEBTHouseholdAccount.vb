@@ -1,0 +1,5 @@
+Option Strict On
+Option Explicit On
+
+Partial Class dsEBTHouseholdAccount
+End Class

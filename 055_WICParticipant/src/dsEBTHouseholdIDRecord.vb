@@ -1,0 +1,3 @@
+Partial Class dsEBTHouseholdIDRecord
+
+End Class

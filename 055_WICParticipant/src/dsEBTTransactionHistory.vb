@@ -1,0 +1,6 @@
+Partial Class dsEBTTransactionHistory
+    Partial Public Class TransactionHistoryDataTable
+
+    End Class
+
+End Class

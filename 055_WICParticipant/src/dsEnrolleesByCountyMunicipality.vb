@@ -1,0 +1,5 @@
+Partial Class dsEnrolleesByCountyMunicipality
+	Partial Class EnrolleesByCountyMunicipalityDataTable
+
+	End Class
+End Class

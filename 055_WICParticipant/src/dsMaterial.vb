@@ -1,0 +1,3 @@
+Partial Class dsMaterial
+
+End Class

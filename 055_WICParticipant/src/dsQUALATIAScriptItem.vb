@@ -1,0 +1,3 @@
+Partial Class dsQUALATIAScriptItem
+
+End Class

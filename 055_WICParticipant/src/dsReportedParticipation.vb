@@ -1,0 +1,2 @@
+Partial Class dsReportedParticipation
+End Class

@@ -1,0 +1,12 @@
+Namespace RALRIVEL.Security
+    ''' <summary>
+    ''' Ordered so that a higher value grants more. altNone is 1, so the default value 0 matches no
+    ''' member.
+    ''' </summary>
+    Public Enum AccessLevelTypeEnum
+        altNone = 1
+        altView = 2
+        altAdd = 3
+        altFull = 4
+    End Enum
+End Namespace

@@ -1,0 +1,14 @@
+Namespace RALRIVEL.Security
+    ''' <summary>
+    ''' These have no explicit values, so Access is 0 and also the default. Reordering the members
+    ''' changes their numbers.
+    ''' </summary>
+    Public Enum AccessVerb
+        Access
+        View
+        Add
+        Edit
+        Delete
+        Copy
+    End Enum
+End Namespace

@@ -1,0 +1,26 @@
+Namespace WIC.Security.Mapping
+
+Public Class StaffMemberListItemMapping
+    Inherits DRALENIA.BPDS.DataAccess.Base.MappingBase
+
+    Private Shared Mappings As DRALENIA.BPDS.DataAccess.FieldMappings
+
+    ''' <summary>
+    ''' Built once and cached. It supplies only the UserLocationRole table name and adds no field
+    ''' mappings.
+    ''' </summary>
+    Public Shared Function GetMappings() As DRALENIA.BPDS.DataAccess.FieldMappings
+        If Mappings Is Nothing Then
+            Mappings = New DRALENIA.BPDS.DataAccess.FieldMappings
+
+            With Mappings
+                .TableName = "UserLocationRole"
+            End With
+        End If
+
+        Return Mappings
+    End Function
+
+End Class
+
+End Namespace

@@ -1,0 +1,12 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace ParticipantServices
+    
+    Partial Public Class ParticipantServices
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+        
+    End Class
+    
+End Namespace

@@ -1,0 +1,41 @@
+''' <summary>
+''' Values are sparse, for example 1, 3, 4, 7, 8 and 10. Do not loop over a numeric range or
+''' assume neighbouring members differ by one.
+''' </summary>
+Public Enum EventsTypeEnum As Integer
+    Applicant = 1
+    Complaint = 3
+    ComplianceBuy = 4
+    Renewals = 7
+    Termination = 8
+    StampReplacement = 10
+    MonitoringVisit = 11
+    LetterSent = 12
+    SanctionAssesed = 14
+
+    ''' <summary>
+    ''' The blank lines only group members. Each value is explicit, so inserting a member never
+    ''' shifts the others.
+    ''' </summary>
+    ApprovedChecks = 18
+    SpecialTraining = 19
+
+    ApprovedChecksAdjustedPayment = 21
+    NotApprovedChecks = 22
+    Hearing = 23
+
+    AnnualTrainingScheduled = 40
+    NewVendorTraining = 42
+    InteractiveTrainingScheduled = 44
+
+    TerminatedStamp = 46
+    TelephoneCall = 51
+    NewVendorAuthorization = 52
+    InventoryAudit = 53
+    ScheduleMonitoringVisit = 55
+    Document = 57
+    SnapAction = 59
+    Claim = 60
+    ComplianceInvestigation = 68
+    EducationalBuy = 72
+End Enum

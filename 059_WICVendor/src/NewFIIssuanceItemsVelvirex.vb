@@ -1,0 +1,14 @@
+Public Class NewFIIssuanceItemsVelvirex
+    Inherits DRALENIA.BPDS.BusinessObjectCollection
+    ''' <summary>
+    ''' Typed view over the base collection. The cast fails on an element of another type.
+    ''' </summary>
+    Default Public Overloads Property Item(ByVal index As Integer) As NewFIIssuanceItemVelvirex
+        Get
+            Return CType(MyBase.Item(index), NewFIIssuanceItemVelvirex)
+        End Get
+        Set(ByVal Value As NewFIIssuanceItemVelvirex)
+            MyBase.Item(index) = Value
+        End Set
+    End Property
+End Class

@@ -1,0 +1,183 @@
+''' <summary>
+''' Numbering starts at 1, so a default-initialized value of 0 matches no member.
+''' </summary>
+Public Enum StoreTypeEnum
+    ChainWithoutPharmacy = 1
+    ChainWithPharmacy = 2
+    Independent = 3
+    Franchise = 4
+    IndependentPharmacy = 5
+    PharmacyChain = 6
+    Commissary = 7
+    CoOp = 8
+    WICOnly = 9
+    Other = 10
+    Manufacturer = 11
+    Convert = 12
+    DirectDistributionCenter = 13
+    HomeFoodDeliveryContractor = 14
+    SuperMarket = 15
+End Enum
+''' <summary>
+''' All is 0, the default value, so an unassigned wholesaler type reads as All.
+''' </summary>
+Public Enum WholesalerTypeEnum
+    All = 0
+    GroceryWholesaler = 1
+    PharmacyWholesaler = 2
+    FormulaWholesaler = 3
+    MilkWholesaler = 4
+End Enum
+Public Enum ViolationCategoryEnumType
+    ViolationType = 0
+    MonitorArea = 1
+End Enum
+''' <summary>
+''' Values are explicit and have gaps, so existing numbers stay fixed when members are added.
+''' </summary>
+Public Enum FollowupActivitiesTypeEnum
+    LogApplication = 2
+    ComplianceBuy = 4
+    ComplianceBuyReturned = 5
+    ApplicationWizard = 6
+    Termination = 8
+    MonitoringVisit = 9
+    LetterSent = 12
+    ViolationFound = 13
+    SanctionAssessed = 14
+    VendorDenial = 15
+    StampIssuance = 16
+    SignaturePageReturned = 17
+    AdminReviewDecision = 20
+    Hearing = 23
+    AdminReview = 24
+    Disqualification = 25
+    FinesCollected = 26
+    FirstDenialLetterReturned = 27
+    RescheduledHearingDate = 28
+    ComplaintsResolved = 29
+    SecondDenialLetterReturned = 30
+    StampReturned = 37
+    Probation = 38
+    SpecialTrainingAttended = 39
+    AnnualTrainingAttended = 41
+    NewVendorTrainingAttended = 43
+    InteractiveTrainingAttended = 45
+    ComplianceBuyChecks = 47
+    ReinstateVendorandVendorStamp = 48
+    TelephoneCall = 51
+    InventoryAudit = 53
+    InventoryAuditComplete = 54
+    MonitoringVisitCompleted = 56
+    Document = 57
+    SnapAction = 59
+    FederalSanction = 61
+    CivilMoneyPenalty = 62
+    Fine = 63
+    Rescission = 64
+    Collection = 65
+    CertificationStep = 66
+    CostContainment = 67
+    ComplianceInvestigationCompleted = 69
+    CorrectiveActionPlan = 70
+    CorrectiveAction = 71
+    EducationalBuy = 72
+    WaitingList = 73
+    ContractIssued = 74
+    AbuseNoted = 75
+End Enum
+''' <summary>
+''' With no explicit values, members take 0 to 3 in declaration order, so reordering changes their
+''' numbers.
+''' </summary>
+Public Enum VendorInfoChangedEnum
+    VICVendorStatus
+    VICStampNumber
+    VICDemographics
+    VICEvents
+End Enum
+''' <summary>
+''' osNone is 0, the default for an unassigned value.
+''' </summary>
+Public Enum OwnershipStructureTypeEnum
+    osNone = 0
+    osCorporation = 1
+    osSoleOwnership = 2
+    osPartnership = 3
+    osCommissary = 4
+    osOther = 5
+End Enum
+Public Enum TrainingTypeEnum
+    ttAnnualTraining = 1
+    ttNewVendorTraining = 2
+    ttInteractiveTraining = 3
+    ttSpecialTraining = 4
+End Enum
+''' <summary>
+''' Numbering is implicit from 0, so Above50Percent is 7. Adding a member anywhere but the end
+''' renumbers the ones after it.
+''' </summary>
+Public Enum PeerGroupEvaluationCategories
+    SalesVolume
+    WICSales
+    CashRegisterCount
+    SquareFootage
+    GeographicArea
+    StoreType
+    Scanners
+    Above50Percent
+End Enum
+Public Enum VendorLetterTypeEnum
+    vltLetterSentOutsideSystem = 0
+    vltVendorApplication = 1
+    vltDistrictApplication = 2
+    vltPharmacyApplication = 3
+    vltPharmacyChainApplication = 4
+    vltWaitingLetter = 5
+    vltInterimApplication = 6
+    vltApplicationApproval = 7
+    vltApplicationDenial = 8
+    vltContrctExpire = 9
+    vltStateApprove = 20
+    vltStateDeny = 21
+    vltComplianceBuy = 22
+    vltComplianceBuyMeeting = 23
+    vltStateApproval = 25
+    vltStateDenial = 26
+    vltContrctTerminateStoreClose = 40
+    vltContrctTerminateOwnerChange = 41
+    vltContrctTerminateWithdrawal = 42
+    vltFoodStampNotification = 43
+    vltLetterNotExists = 44
+    vltDisqualificationNotification = 45
+    vltPendingDisqualification = 46
+    vltTerminateContract = 47
+    vltOnsite = 60
+    vltOnsiteWarning = 61
+    vltCPLSurvey = 80
+    ''Stamp Replacement letter -START
+    vltVendorNewStamp = 100
+    vltVendorReplaceStamp = 101
+    vltStampReplacementFee = 102
+    ''Stamp Replacement letter -END
+
+    vltAnnualTraining = 120
+    vltStdMakeupTraining = 121
+    vltSpecialTraining = 122
+    vltOrientationTraining = 123
+    'CHG0032378 - adding new vendor training
+    vltNewVendorTraining = 124
+    vltNewVendorMakeupTraining = 125
+    'CHG0032378 - end of adding new vendor training
+
+    vltPrintLabelsOnly = 130
+    ''' <summary>
+    ''' Declared after 130 but valued 126. Each letter is identified by its number, not its
+    ''' declaration order.
+    ''' </summary>
+    vltInteractiveTraining = 126
+    vltVendorPriceSurvey = 127
+    vltCustomMailMergeTemplate = 128
+
+    vltMailingLabels = 130
+End Enum

@@ -1,0 +1,24 @@
+Imports WIC.Vendor.Mapping
+Imports DRALENIA.BPDS.Base
+Imports DRALENIA.BPDS
+
+Public Class VendorRankingListItems
+    Inherits BusinessObjectCollection
+
+#Region " Methods  "
+
+    ''' <summary>
+    ''' Typed indexer. Getting an element of another type throws InvalidCastException from CType.
+    ''' </summary>
+    Default Public Shadows Property Item(ByVal index As Integer) As VendorRankingListItem
+        Get
+            Return CType(MyBase.Item(index), VendorRankingListItem)
+        End Get
+        Set(ByVal Value As VendorRankingListItem)
+            MyBase.Item(index) = Value
+        End Set
+    End Property
+
+#End Region
+
+End Class

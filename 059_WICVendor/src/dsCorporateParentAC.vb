@@ -1,0 +1,3 @@
+Partial Class dsCorporateParentAC
+
+End Class

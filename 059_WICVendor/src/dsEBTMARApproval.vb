@@ -1,0 +1,6 @@
+Partial Class dsEBTMARApproval
+    Partial Class MARApprovalDataTable
+
+    End Class
+
+End Class

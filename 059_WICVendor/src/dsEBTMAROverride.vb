@@ -1,0 +1,5 @@
+Partial Class dsEBTMAROverride
+#Region "Local member variables"
+
+#End Region
+End Class

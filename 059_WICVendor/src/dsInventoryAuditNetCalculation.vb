@@ -1,0 +1,2 @@
+Partial Class dsInventoryAuditNetCalculation
+End Class

@@ -1,0 +1,11 @@
+Imports WIC.Windows.Common
+Namespace Global.RALRIVEL.Windows.Common
+''' <summary>
+''' ntLetter is zero, so an unset notice type reads as a letter.
+''' </summary>
+Public Enum NoticeTypeEnumType
+    ntLetter
+    ntReport
+    ntPostCard
+End Enum
+End Namespace

@@ -1,0 +1,13 @@
+Imports WIC.Windows.Common
+Namespace Global.RALRIVEL.Windows.Common
+''' <summary>
+''' yearly is zero and is therefore what an unset value holds.
+''' </summary>
+Public Enum ReportPeriodEnum
+    yearly
+    quarterly
+    FirstHalf
+    AnnualPreliminary
+    AnnualFinal
+End Enum
+End Namespace

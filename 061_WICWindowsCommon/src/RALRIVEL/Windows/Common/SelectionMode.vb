@@ -1,0 +1,12 @@
+Imports WIC.Windows.Common
+Namespace Global.RALRIVEL.Windows.Common
+''' <summary>
+''' Shares its name with the Windows Forms SelectionMode, so qualify it when both namespaces are
+''' imported.
+''' </summary>
+Public Enum SelectionMode
+    SingleSelect
+    MultiSelect
+    NoSelect ' Disable selection which shows grid as Read-only grid
+End Enum
+End Namespace

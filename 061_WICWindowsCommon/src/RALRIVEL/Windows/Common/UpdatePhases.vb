@@ -1,0 +1,17 @@
+Imports WIC.Windows.Common
+Namespace Global.RALRIVEL.Windows.Common
+''' <summary>
+''' Complete is zero, so an unset phase reads as Complete.
+''' </summary>
+Public Enum UpdatePhases
+    Complete
+    InProgress
+    Scavenging
+    Downloading
+    Validating
+    ReStarting
+    ReadytoApply
+    Applying
+    Finalizing
+End Enum
+End Namespace

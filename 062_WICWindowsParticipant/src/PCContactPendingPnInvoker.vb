@@ -1,0 +1,206 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports System.Text
+Imports Microsoft.Office.Interop.Excel
+Imports WIC.Breastfeeding
+Imports WIC.Reporting
+Imports WIC.Shared.Settings
+Imports WIC.Windows.Common
+Imports WIC.Windows.Reporting
+
+''' <summary> This class compiles the inputs required to generate the PeerCounselor Contact Pending - Prenatal
+'''           report and invokes it to render on demand.
+''' </summary>
+Public Class PCContactPendingPnInvoker
+	Inherits ReportInvoker
+	Private Const RPT_DESC As String = "Lists pregnant participants who have not been contacted by a peer counselor."
+	Private Const RPT_ID As String = "CLN009"
+	Private Const RPT_NAME As String = "Peer Counselor Contact Pending - Prenatal"
+	Private Const RPT_PATH As String = "..\Reports\PCContactPendingPn.rpt"
+	Private Const RPT_SPROC As String = "dbo.GetPCContactPendingPn"
+
+	Private Const RPT_HELP_TOPIC As String = ""
+	Private Const RPT_HELP_TOPIC_ID As String = "97300"
+
+	Private ReadOnly sprocDataSetType As Type = GetType(dsPCContactPendingPn)
+
+	Public Sub New(ByVal dialogIcon As Icon, Optional ByVal isClinic As Boolean = False)
+		MyBase.New( , dialogIcon)
+
+		HelpTopicID = RPT_HELP_TOPIC_ID
+		HelpKeyword = RPT_HELP_TOPIC
+		ReportDescription = RPT_DESC
+		ReportID = RPT_ID
+		ReportName = RPT_NAME
+		ReportPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, RPT_PATH)
+
+		'Sets the Report Invoker Interface Style
+		With InterfaceStyle
+			.ShowDateRange2 = True
+			.ShowClinicListBox = True
+			' GetReportData and OnCreateReport treat GenericRadioButtonIndex = 1 as the
+			' no-contacts choice, so reordering these strings changes what is queried.
+			.GenericRadioButtons = New String() {"Participant Selection", "Participants with No Contacts during Pregnancy", "All Participants"}
+			.ShowReportDestinationWithRawData = True
+
+			If isClinic Then
+				.UseCurrentAgency = True
+			Else
+				.ShowReportBy = True
+				.ShowReportByState = True
+				.ShowGranteeDropDown = True
+				.ShowAgencyDropDown = True
+			End If
+		End With
+	End Sub
+
+	Protected Overrides Function CreateDialog() As Form
+		Dim dlgForm As Form = MyBase.CreateDialog()
+		dlgForm.Text = "Generate " & Me.ReportName & " Report"
+		Return dlgForm
+	End Function
+
+	Protected Overrides Function GetReportData( _
+	 ByVal ReportDialog As Form) As DataSet
+		Dim rdialog As frmReportDialogBase
+		Dim ds As DataSet = Nothing
+
+		' Any other form type returns Nothing, and OnCreateReport then produces no output.
+		If TypeOf ReportDialog Is frmReportDialogBase Then
+			rdialog = DirectCast(ReportDialog, frmReportDialogBase)
+
+			Try
+				' This creates a new, empty dsPCContactPendingPn, which GetSprocDataSet below
+				' fills.
+				ds = Activator.CreateInstance(sprocDataSetType)
+			Catch
+				Throw
+			End Try
+
+			' Set the Parameters
+			Try
+				Dim alParamList As New List(Of String())
+				Dim paramValue As String()
+
+				' Dates go as yyyy-MM-dd strings, so the current culture's date order does not
+				' change what is sent.
+				paramValue = {"@startDate", CStr(31), String.Empty, rdialog.ApplicationFromDate.ToString("yyyy-MM-dd")}
+				alParamList.Add(paramValue)
+
+				' One day is added so the bound is midnight after the To date. For example, a
+				' To date of 03/31 sends 04/01, and rows from any time on the To day fall
+				' before it.
+				paramValue = {"@expireDate", CStr(31), String.Empty, rdialog.ApplicationToDate.AddDays(1).ToString("yyyy-MM-dd")}
+				alParamList.Add(paramValue)
+
+				' An empty grantee selection is sent as "0" rather than as an empty string.
+				paramValue = {"@granteeId", CStr(8), String.Empty, CStr(IIf(rdialog.GranteeIDs.Length = 0, "0", rdialog.GranteeIDs))}
+				alParamList.Add(paramValue)
+
+				paramValue = {"@agencyId", CStr(22), CStr(3), rdialog.AgencyIDs}
+				alParamList.Add(paramValue)
+
+				' Only the clinic part of each selection is sent, not the agency+clinic key
+				' used by the breastfeeding report.
+				paramValue = {"@clinicIdList", CStr(22), CStr(8000), StripAgencyFromClinics(rdialog.ServiceSiteIDs)}
+				alParamList.Add(paramValue)
+
+
+				' CStr of the Boolean sends "True" or "False". This test must stay in step
+				' with hasNoContactsSelected in OnCreateReport.
+				paramValue = {"@hasNoContacts", CStr(2), String.Empty, CStr(rdialog.GenericRadioButtonIndex = 1)}
+				alParamList.Add(paramValue)
+
+				'Calls the Business Tier Function to Fill the DataSet.
+				ServiceAgents.Instance.SystemServicesAgent.GetSprocDataSet(ds, RPT_SPROC, alParamList.ToArray, False)
+
+			Catch
+				Throw
+			End Try
+		End If
+
+		Return ds
+	End Function
+
+	Protected Overrides Sub OnCreateReport(ByVal ReportDialog As Form)
+		'Generates the data to be plugged into the report
+		ReportData = GetReportData(ReportDialog)
+
+		If ReportData Is Nothing Then
+			Return
+		End If
+		Try
+			Dim rdialog As frmReportDialogBase
+			Dim reportDateRange As String
+			' ReportData is non-Nothing only when GetReportData accepted a
+			' frmReportDialogBase, so this cast matches.
+			rdialog = DirectCast(ReportDialog, frmReportDialogBase)
+			Dim hasNoContactsSelected = rdialog.GenericRadioButtonIndex = 1
+
+			Dim pcContactSetText As String = CStr(IIf(hasNoContactsSelected, "Participants with No Contacts during Pregnancy", "All Participants"))
+			' The escaped slash is literal, so the range reads MM/dd/yyyy whatever the
+			' culture's date separator is.
+			reportDateRange = rdialog.ApplicationFromDate.ToString("MM\/dd\/yyyy") + " - " + rdialog.ApplicationToDate.ToString("MM\/dd\/yyyy")
+
+			' Excel gets only the raw rows of the first table and returns before the report
+			' parameters are built.
+			Select Case rdialog.OutputDestination
+				Case OutputDestination.Excel
+					ExportToExcel.SaveAsExcel(ReportData.Tables(0), ReportID, UserName, StateName, ReportName, pcContactSetText, reportDateRange, XlPageOrientation.xlLandscape, "")
+					Return
+			End Select
+			Dim alParamFields As New List(Of ReportParameter)
+			alParamFields.Add(New ReportParameter("parHasNoContacts", hasNoContactsSelected))
+			alParamFields.Add(New ReportParameter("parReportId", ReportID))
+			alParamFields.Add(New ReportParameter("parReportTitle", StateName))
+			alParamFields.Add(New ReportParameter("parReportTitle2", ReportName))
+			alParamFields.Add(New ReportParameter("parReportTitle3", pcContactSetText))
+			alParamFields.Add(New ReportParameter("parReportTitle4", reportDateRange))
+			alParamFields.Add(New ReportParameter("parUserName", UserName))
+
+			Select Case rdialog.OutputDestination
+				Case OutputDestination.File
+					ReportManager.SendReportToFile(ReportData, alParamFields.ToArray, ReportPath, _
+						OutputFileFormat.PortableDocFormat, "")
+
+				Case OutputDestination.Printer
+					ReportManager.SendReportToPrinter(ReportData, alParamFields.ToArray, ReportPath, PrinterType.LaserJet, _
+						1, PaperOrientation.Landscape, WIC.Reporting.DuplexSetting.Simplex)
+
+				Case OutputDestination.Preview
+					ReportManager.SendReportToViewer(ReportData, alParamFields.ToArray, ReportPath, PrinterType.LaserJet, _
+						ReportName + " Report", 1, PaperOrientation.Landscape, False)
+
+			End Select
+		Catch
+			Throw
+		End Try
+	End Sub
+
+	''' <summary>
+	''' Keeps only the clinic part of each CR-separated "agency,clinic" line, trimmed and
+	''' left-padded to 3 characters, then joins them with commas. For example, "5,12" and "7,3"
+	''' give " 12,  3". The same clinic number under two agencies appears twice. A line with no
+	''' comma throws IndexOutOfRangeException.
+	''' </summary>
+	Private Shared Function StripAgencyFromClinics(ByVal agencyClinicIdList As String) As String
+		If agencyClinicIdList Is Nothing OrElse agencyClinicIdList.Length = 0 Then
+			Return String.Empty
+		End If
+
+		Dim sb As New StringBuilder
+		Dim agencyClinic As String()
+
+		For Each agencyClinicID As String In agencyClinicIdList.Split(vbCr)
+			agencyClinic = agencyClinicID.Split(","c)
+			sb.Append("," & Right("   " & agencyClinic(1).Trim, 3))
+		Next
+
+		If sb.Length > 0 Then
+			' Drops the comma added before the first entry.
+			Return sb.ToString.Substring(1)
+		End If
+
+		Return String.Empty
+	End Function
+End Class

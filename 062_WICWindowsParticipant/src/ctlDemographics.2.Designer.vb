@@ -1,0 +1,54 @@
+Partial Public Class ctlDemographics
+    Inherits ctlParticipantControlBase
+
+    Friend WithEvents umeTelephone1 As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeTelephone2 As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents txtMaidenFirst As System.Windows.Forms.TextBox
+    Friend WithEvents txtMaidenLast As System.Windows.Forms.TextBox
+    Friend WithEvents umeMailZip As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents tpDemographics As System.Windows.Forms.TabPage
+    Friend WithEvents lblRegisterToVote As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents cboLocalUseAnswer1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboStateUseAnswer6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboStateUseAnswer5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboStateUseAnswer4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboStateUseAnswer3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboStateUseAnswer2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboStateUseAnswer1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLocalUseAnswer4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLocalUseAnswer2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLocalUseAnswer6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLocalUseAnswer5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLocalUseAnswer3 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblStateUseQuestion6 As System.Windows.Forms.Label
+    Friend WithEvents lblStateUseQuestion5 As System.Windows.Forms.Label
+    Friend WithEvents lblStateUseQuestion4 As System.Windows.Forms.Label
+    Friend WithEvents lblStateUseQuestion3 As System.Windows.Forms.Label
+    Friend WithEvents lblStateUseQuestion2 As System.Windows.Forms.Label
+    Friend WithEvents lblStateUseQuestion1 As System.Windows.Forms.Label
+    Friend WithEvents lblAnnualIncomeValue As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblInEligibilityDateText As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblInEligibilityDateVal As Infragistics.Win.Misc.UltraLabel
+    Public WithEvents lblTerminationDateVal As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblWaitingListBeginDateVal As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblInEligibilityReasonVal As Infragistics.Win.Misc.UltraLabel
+    Public WithEvents lblTerminationReasonVal As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblApplicationDateVal As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnIncomeCalculator As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents utcDemographics As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents utscDemographics As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents utpAdditionalInfo1 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents utpAdditionalInfo2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents utpSubDemographics As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents umeMailState As WIC.Windows.Common.UltraMaskedEditControl
+    Public WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Friend WithEvents txtMedicaidID As TextBox
+    Friend WithEvents lblMedicaidID As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents ucboHowHeardWic As WIC.Windows.Common.HaloSafe.UltraCombo
+    Friend WithEvents ucboDisability As WIC.Windows.Common.HaloSafe.UltraCombo
+    Friend WithEvents ucboMedicalHomeType As WIC.Windows.Common.HaloSafe.UltraCombo
+    Friend WithEvents ucboInsuranceType As WIC.Windows.Common.HaloSafe.UltraCombo
+    Friend WithEvents ucboCorrespondencePreference As WIC.Windows.Common.HaloSafe.UltraCombo
+    Friend WithEvents ucboLanguage2 As WIC.Windows.Common.HaloSafe.UltraCombo
+    Friend WithEvents ucboLanguage1 As WIC.Windows.Common.HaloSafe.UltraCombo
+End Class

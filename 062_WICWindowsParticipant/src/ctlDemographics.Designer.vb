@@ -1,0 +1,64 @@
+Partial Public Class ctlDemographics
+    Inherits Windows.Participant.ctlParticipantControlBase
+
+    Friend WithEvents lblMedicalHome As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblTypeOfMedicalHome As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblInsuranceType As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblDisablility As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblHardship As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblHowHeardWIC As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents grpStateUseQuestions As WIC.Windows.Common.GroupBox
+    Friend WithEvents grpLocalQuestions As WIC.Windows.Common.GroupBox
+    Friend WithEvents lblLocalUseQuestion4 As System.Windows.Forms.Label
+    Friend WithEvents lblLocalUseQuestion3 As System.Windows.Forms.Label
+    Friend WithEvents lblLocalUseQuestion2 As System.Windows.Forms.Label
+    Friend WithEvents lblLocalUseQuestion6 As System.Windows.Forms.Label
+    Friend WithEvents lblLocalUseQuestion5 As System.Windows.Forms.Label
+    Friend WithEvents lblLocalUseQuestion1 As System.Windows.Forms.Label
+    Friend WithEvents grpAuthRep As WIC.Windows.Common.GroupBox
+    Friend WithEvents txtAuthRepMI As System.Windows.Forms.TextBox
+    Friend WithEvents txtAuthRepFirst As System.Windows.Forms.TextBox
+    Friend WithEvents lblAuthRepMI As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblAuthRepFirst As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblAuthRepLast As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents txtAuthRepLast As System.Windows.Forms.TextBox
+    Friend WithEvents lblMaritalStatus As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblEduLevel As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents grpHouseholdLanguage As WIC.Windows.Common.GroupBox
+    Friend WithEvents lblCorrespondencePreference As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents chkNeedInterpreter As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLanguage2Spoken As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLanguage2Read As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLanguage1Spoken As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLanguage1Read As System.Windows.Forms.CheckBox
+    Friend WithEvents lblLanguage2 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblLanguage1 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents grpOther As WIC.Windows.Common.GroupBox
+    Friend WithEvents lblWICPriorityVal As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblWICPriorityText As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblTermDateText As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblAppDateText As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblTermReasonText As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblInEligReasonText As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblWaitListBeginDTText As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents grpAltRepProxy2 As WIC.Windows.Common.GroupBox
+    Friend WithEvents txtProxyMI As System.Windows.Forms.TextBox
+    Friend WithEvents txtProxyFirst As System.Windows.Forms.TextBox
+    Friend WithEvents lblProxyMi As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblProxyFirst As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblProxyLast As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents txtProxyLast As System.Windows.Forms.TextBox
+    Friend WithEvents grpAltRepProxy1 As WIC.Windows.Common.GroupBox
+    Friend WithEvents txtAltAuthRepMI As System.Windows.Forms.TextBox
+    Friend WithEvents txtAltAuthRepFirst As System.Windows.Forms.TextBox
+    Friend WithEvents lblAltAuthRepMI As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblAltAuthRepFirst As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblAltAuthRepLast As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents txtAltAuthRepLast As System.Windows.Forms.TextBox
+    Friend WithEvents umeResidenceState As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeResidenceZip As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents txtMailAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtResidenceAddress As System.Windows.Forms.TextBox
+    Friend WithEvents umeSocialSecurityNumber As WIC.Windows.Common.UltraMaskedEditControl
+
+End Class

@@ -1,0 +1,52 @@
+Partial Public Class ctlHealthInformation
+    Inherits ctlParticipantControlBase
+
+    Friend WithEvents lblMotherNameValue As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblMotherName As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents chkMotherOnWic As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents lblCigsPerDay3MonthsPPreg As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblCigsPerDayCurrent As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents umeCigsPerDay3MonthsPPreg As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeAlcDrinksPerWeek3Months As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeAlcDrinksPerWeekCurrent As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents cboMultivitaminDuringPreg As System.Windows.Forms.ComboBox
+    Friend WithEvents cboMultivitaminPriorToPreg As System.Windows.Forms.ComboBox
+    Friend WithEvents umeAlcDrinksPerWeekCurrentPP As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeAlcDrinksPerWeek3MonthsPP As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents utpPostpartumInformation As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents utabHealthInformation As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents utpPregnancyInformation As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents umePrePregnancyHeight As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents lblPrePregnancyHeight As Infragistics.Win.Misc.UltraLabel
+    Public WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Public WithEvents btnInfantsBornFromThisPregnancy As System.Windows.Forms.Button
+    Friend WithEvents lblBMIText As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblBMIValue As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblFoodPkg3VerifiedPregnancy As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents chkRequiresFoodPkg3Pregnancy As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents lblFoodPkg3VerifiedChild As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents chkRequiresFoodPkg3Child As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents grpMedicalCondition As WIC.Windows.Common.GroupBox
+    Friend WithEvents chkHypertensionC As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkDiabetesMellitusC As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkDiabetesMellitusP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkGestationalDiabetesP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkHypertensionP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents grpHistoryOfPP As WIC.Windows.Common.GroupBox
+    Friend WithEvents chkHistoryOfGestationalDiabetesPP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkHistoryOfPreeclampsiaP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkHistoryOfGestationalDiabetesP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkMultiFetalGestationPP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkHypertensionPP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkDiabetesMellitusPP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents lblFoodPkg3Verified As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents chkRequiresFoodPkg3 As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkCSectionDelivery As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkOnWicDuringPregnancy As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkDidNotRecPrenatalCarePP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents lblDatePrenatalCareBeganPP As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents chkHistoryOfPreeclampsiaPP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents lblExpectedDeliveryPostpartum As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblLMPStartDatePostpartum As Infragistics.Win.Misc.UltraLabel
+End Class

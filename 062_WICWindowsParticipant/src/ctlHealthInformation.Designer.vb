@@ -1,0 +1,50 @@
+Partial Public Class ctlHealthInformation
+    Inherits ctlParticipantControlBase
+
+    Friend WithEvents umeNumberOfWicPregnancies As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeLastPregnancyEnded As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeNumOfPrevPreg20OrMoreWeeks As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeNumberOfLiveBirths As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeNumberOfPregnancies As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents lblNumOfPrevPreg20OrMoreWeeks As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblLastPregnancyEnded As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents grpPregnancyHistory As WIC.Windows.Common.GroupBox
+    Friend WithEvents chkFetalOrNeonatalLoss As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkPrematureBirth As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkLowBirthWeight As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents grpAlcoholIntake As WIC.Windows.Common.GroupBox
+    Friend WithEvents grpPostPartumInfo As WIC.Windows.Common.GroupBox
+    Friend WithEvents cboBirthingFacility As System.Windows.Forms.ComboBox
+    Friend WithEvents lblWeightAtDelivery As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblHospitalDischargeDate As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblDatePrenatalCareBegan As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents chkHasNotYetReceivedPrenatalCare As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents lblAgeAtConceptionValue As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblNumberOfPregnancies As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblNumberOfLiveBirths As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblNumberOfWicPregnancies As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblAlcoholDrinksPerWeekCurrent As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblBirthingFacility As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblWeightGained As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents umeWeightGained As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents umeDatePrenatalCareBeganPP As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents grpCigaretteUsagePP As WIC.Windows.Common.GroupBox
+    Friend WithEvents grpAlcoholIntakePP As WIC.Windows.Common.GroupBox
+    Friend WithEvents lblCigarrettesPerDay3MonthsPP As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents umeCurrentCigarettesPerDayPP As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents cboSmokingChangePP As System.Windows.Forms.ComboBox
+    Friend WithEvents umeCigaretteUsagePerDay3MonthsPriorToPregnancyPP As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents lblCigarettesPerDayCurrentPP As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblSmokingChangePP As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents grpPregnancyHistoryPP As WIC.Windows.Common.GroupBox
+    Friend WithEvents chkFetalOrNeonatalLossPP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkPrematureBirthPP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents chkLowBirthWeightPP As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents umeWeightAtDelivery As WIC.Windows.Common.UltraMaskedEditControl
+    Friend WithEvents lblActualDeliveryDate As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblAlcoholDrinksWeekCurrentPP As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblAlcoholDrinksPerWeek3MonthsPP As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblAlcoholDrinksPerWeek3Months As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblMotherStateWicIdValue As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblMotherStateWicIdText As Infragistics.Win.Misc.UltraLabel
+End Class

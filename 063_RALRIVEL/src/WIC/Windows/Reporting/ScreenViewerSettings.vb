@@ -1,0 +1,138 @@
+Imports System.Drawing.Printing
+Namespace WIC.Windows.Reporting
+''' <summary>
+''' Viewer output. Its print values are copied to the viewer's PrintSettings before display. Because
+''' it implements IPrintSettings members, an instance is also an IPrintSettings.
+''' </summary>
+Public Class ScreenViewerSettings : Inherits OutputSettings : Implements IScreenViewerSettings
+    Private m_Viewer As IReportViewer
+    Public Property Viewer() As IReportViewer Implements IScreenViewerSettings.Viewer
+        Get
+            Return m_Viewer
+        End Get
+        Set(ByVal Value As IReportViewer)
+            m_Viewer = Value
+        End Set
+    End Property
+
+    Public Overrides ReadOnly Property OutputDestination() As WIC.Reporting.OutputDestination
+        Get
+            Return WIC.Reporting.OutputDestination.ScreenViewer
+        End Get
+    End Property
+    Public Property DuplexSetting() As WIC.Reporting.DuplexSetting Implements IPrintSettings.DuplexSetting
+        Get
+            Return m_DuplexSetting
+        End Get
+        Set(ByVal value As WIC.Reporting.DuplexSetting)
+            m_DuplexSetting = value
+        End Set
+    End Property
+
+    Public Property PaperOrientation() As WIC.Reporting.PaperOrientation Implements IPrintSettings.PaperOrientation
+        Get
+            Return m_PaperOrientation
+        End Get
+        Set(ByVal value As WIC.Reporting.PaperOrientation)
+            m_PaperOrientation = value
+        End Set
+    End Property
+
+    Public Property PrinterName() As String Implements IPrintSettings.PrinterName
+        Get
+            Return m_PrinterName
+        End Get
+        Set(ByVal value As String)
+            m_PrinterName = value
+        End Set
+    End Property
+
+    Public Property Copies() As Integer Implements IPrintSettings.Copies
+        Get
+            Return m_Copies
+        End Get
+        Set(ByVal value As Integer)
+            ' Only the lower bound is checked here. CShort in ShowPrintDialog also limits copies
+            ' to 32767.
+            If value < 1 Then
+                Throw New ArgumentOutOfRangeException("Copies", "The value for this property must be greater than zero.")
+            End If
+
+            m_Copies = value
+        End Set
+    End Property
+
+    Private mTray As Integer = 7
+    Public Property Tray() As Integer Implements IPrintSettings.Tray
+        Get
+            Return mTray
+        End Get
+        Set(ByVal Value As Integer)
+            mTray = Value
+        End Set
+    End Property
+
+    Public Property Collate() As Boolean Implements IPrintSettings.Collate
+        Get
+            Return m_Collate
+        End Get
+        Set(ByVal value As Boolean)
+            m_Collate = value
+        End Set
+    End Property
+
+    Private m_DuplexSetting As WIC.Reporting.DuplexSetting = WIC.Reporting.DuplexSetting.Default
+    Private m_PaperOrientation As WIC.Reporting.PaperOrientation = WIC.Reporting.PaperOrientation.Default
+    Private m_PrinterName As String
+    Private m_Copies As Integer = 1
+    Private m_Collate As Boolean = True
+
+    Public Sub New()
+        ' Intentionally left blank.
+    End Sub
+
+    ''' <summary>
+    ''' The engine's two-argument CreateReport replaces this viewer with a frmDefaultReportViewer.
+    ''' </summary>
+    Public Sub New(ByVal viewer As IReportViewer)
+        Me.Viewer = viewer
+    End Sub
+
+    ''' <summary>
+    ''' Settings change only on OK. Tray is not shown in the dialog and keeps its value.
+    ''' </summary>
+    Public Function ShowPrintDialog() As DialogResult Implements IPrintSettings.ShowPrintDialog
+        Dim dialog As New PrintDialog
+        dialog.PrinterSettings = New PrinterSettings
+        dialog.AllowPrintToFile = False
+        dialog.AllowSelection = False
+        dialog.AllowSomePages = False
+        dialog.ShowHelp = False
+
+        ' Set default values.
+        dialog.PrinterSettings.Duplex = System.Enum.Parse(GetType(Duplex), m_DuplexSetting.ToString)
+        ' Only LetterLandscape shows as landscape in the dialog.
+        dialog.PrinterSettings.DefaultPageSettings.Landscape = m_PaperOrientation = WIC.Reporting.PaperOrientation.LetterLandscape
+        dialog.PrinterSettings.PrinterName = m_PrinterName
+        ' A copy count above 32767 overflows Short here.
+        dialog.PrinterSettings.Copies = CShort(m_Copies)
+        dialog.PrinterSettings.Collate = m_Collate
+
+        Dim result As DialogResult = dialog.ShowDialog()
+        If result = DialogResult.OK Then
+            m_DuplexSetting = System.Enum.Parse(GetType(WIC.Reporting.DuplexSetting), dialog.PrinterSettings.Duplex.ToString)
+            ' After OK, the orientation is always LetterLandscape or LetterPortrait, so Default is
+            ' lost.
+            m_PaperOrientation = IIf(dialog.PrinterSettings.DefaultPageSettings.Landscape, WIC.Reporting.PaperOrientation.LetterLandscape, WIC.Reporting.PaperOrientation.LetterPortrait)
+            m_PrinterName = dialog.PrinterSettings.PrinterName
+            m_Copies = dialog.PrinterSettings.Copies
+            m_Collate = dialog.PrinterSettings.Collate
+        End If
+
+        dialog.Dispose()
+
+        Return result
+    End Function
+
+End Class
+End Namespace

@@ -1,0 +1,14 @@
+''' <summary>
+''' Tree node type
+''' </summary>    
+Public Enum TreeNodeTypeEnum
+
+    ''' <summary>The root node representing all data for a particular vendor agreement</summary>        
+    tntRootNode
+
+    ''' <summary>An event</summary>        
+    tntEvent
+
+    ''' <summary>Followup activity under event</summary>   
+    tntFollowupActivity
+End Enum

@@ -1,0 +1,13 @@
+''' <summary>
+''' Sort direction for listview column
+''' </summary>    
+Public Enum cSortDirection
+
+    ''' <summary>Ascending</summary>        
+    Ascending
+
+    ''' <summary>Descending</summary>        
+    Descending
+
+
+End Enum
