@@ -519,7 +519,7 @@ Public Sub Save(ByVal BOC As BusinessObjectCollection)
           ' Deleted items are held only as FieldValues, so a fresh object is created for each one.
           ' Its type is the return type of the first property the collection type reports, and
           ' that type needs a public parameterless constructor.
-          BO = CType(Activator.CreateInstance(BOC.GetType.GetDefaultMembers(0).ReflectedType.GetProperties(0).GetGetMethod(False).ReturnType), BusinessObject)
+          BO = CType(Activator.CreateInstance(BOC.GetType.GetDefaultMembers(0).ReflectedType.GetProperties()(0).GetGetMethod(False).ReturnType), BusinessObject)
           BO.FieldValues = FV
           Me.Delete(BO)
        Next

@@ -1,5 +1,5 @@
 Imports DRALENIA.BPDS
-Namespace Global.DRALENIA.NORTARIX
+Namespace Global.DRALENIA.BPDS
 Public Class ValueGenerator
 
 #Region "Variable Declaration"
