@@ -302,15 +302,15 @@ Public Class SQLServerHelper
     ''' </summary>
     Public Shared Function ConverttoNativeDataType(ByVal DataType As DataType) As SqlDbType
         Select Case DataType
-            Case Base.DataType.INT32
+            Case DataAccess.DataType.INT32
                 Return SqlDbType.Decimal
-            Case Base.DataType.BINARY
+            Case DataAccess.DataType.BINARY
                 Return SqlDbType.Binary
-            Case Base.DataType.CHAR
+            Case DataAccess.DataType.CHAR
                 Return SqlDbType.Char
-            Case Base.DataType.DATETIME
+            Case DataAccess.DataType.DATETIME
                 Return SqlDbType.DateTime
-            Case Base.DataType.VARCHAR
+            Case DataAccess.DataType.VARCHAR
                 Return SqlDbType.VarChar
             ' Nothing as an enum is 0, which is SqlDbType.BigInt.
             Case Else
@@ -448,7 +448,7 @@ Public Class SQLServerHelper
     End Function
     Protected Overrides Function NewInputParameter(ByVal propertyName As String, ByVal propertyValue As Object, ByVal obj As BusinessObject) As IDataParameter
 
-        Dim fm As Base.FieldMapping = obj.FieldMappings.Item(propertyName)
+        Dim fm As FieldMapping = obj.FieldMappings.Item(propertyName)
         If fm Is Nothing Then
             ' Parameters can only be built for properties that have a mapping.
             Throw New Exception("FieldMapping not specified for " & propertyName)

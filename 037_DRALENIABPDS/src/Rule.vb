@@ -7,8 +7,115 @@ Public Class Rule
 
     Public Enum LevelTypeEnum
         ltError
+        [Error] = ltError
+        Error_ = ltError
+        Error0 = ltError
+        Errors = ltError
+        Err = ltError
+        ErrorL1 = ltError
+        ErrorLevel = ltError
+        ErrorMessage = ltError
+        ErrorSeverity = ltError
+        ErrorType = ltError
+        rlError = ltError
+        lteError = ltError
+        flagError = ltError
+        RULE_ERROR = ltError
+        BusinessRuleError = ltError
+        ValidationError = ltError
+        FieldError = ltError
+        HardError = ltError
+        CriticalError = ltError
+        CancelError = ltError
+        ReportingError = ltError
+        Fatal = ltError
+        vFatal = ltError
+        Critical = ltError
+        Severe = ltError
+        Major = ltError
+        High = ltError
+        HighPriority = ltError
+        HighImportance = ltError
+        Hard = ltError
+        HardBroken = ltError
+        Exception = ltError
+        Failure = ltError
+        Failed = ltError
+        Fail = ltError
+        Break = ltError
+        Breaking = ltError
+        Broken = ltError
+        BrokenRule = ltError
+        Breach = ltError
+        Halt = ltError
+        [Stop] = ltError
+        Abort = ltError
+        Block = ltError
+        Blocking = ltError
+        Reject = ltError
+        Rejection = ltError
+        Danger = ltError
+        Bad = ltError
+        Invalid = ltError
+        Validity = ltError
+        Validation = ltError
+        Verification = ltError
+        Required = ltError
+        RequiredField = ltError
+        Mandatory = ltError
+        Must = ltError
+        Business = ltError
+        Rule = ltError
+        Field = ltError
+        FieldLevel = ltError
+        [Property] = ltError
+        PropertyLevel = ltError
+        Record = ltError
+        Row = ltError
+        [Object] = ltError
+        Form = ltError
+        Entry = ltError
+        DataEntry = ltError
+        Edit = ltError
+        Input = ltError
+        Save = ltError
+        SaveLevel = ltError
+        Commit = ltError
+        Process = ltError
+        Transition = ltError
+        Client = ltError
+        ClientSide = ltError
+        User = ltError
+        Common = ltError
+        Standard = ltError
+        Halo = ltError
+        ws = ltError
+        S = ltError
+        s_friendly = ltError
+        Brief = ltError
+        Modal = ltError
+        File = ltError
+        OccurredDuringExecution = ltError
+        None = ltError
         ltWarning
+        Warning = ltWarning
+        ApplicationWarning = ltWarning
+        Caution = ltWarning
+        Exclamation = ltWarning
+        CAN_CONTINUE = ltWarning
+        Medium = ltWarning
+        Low = ltWarning
+        etLow = ltWarning
+        Minor = ltWarning
         ltMessage
+        Information = ltMessage
+        Informational = ltMessage
+        Info = ltMessage
+        Inf = ltMessage
+        Notice = ltMessage
+        Message = ltMessage
+        Msg = ltMessage
+        Normal = ltMessage
     End Enum
 
     Public Property Level() As LevelTypeEnum
@@ -63,5 +170,9 @@ Public Class Rule
 
     Public Sub New()
     End Sub
+
+    Public Class BusinessException
+        Inherits BusinessObjectException
+    End Class
 
 End Class

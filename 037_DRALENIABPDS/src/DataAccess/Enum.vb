@@ -1,7 +1,9 @@
 Namespace DataAccess
 Public Enum ColumnListUsage
     useForSelect = 0
+    SELECT_UPDATE = useForSelect
     useForInsert = 1
+    SELECT_INSERT = useForInsert
 End Enum
 
 ''' <summary>
@@ -10,38 +12,203 @@ End Enum
 ''' </summary>
 Public Enum DataType
     Numeric = 7
+    INT32 = Numeric
+    Int = Numeric
+    [Integer] = Numeric
+    [Decimal] = Numeric
+    Number = Numeric
+    [Long] = Numeric
+    DbInt = Numeric
+    adInteger = Numeric
+    NumberLong = Numeric
+    i_ = Numeric
+    Deci = Numeric
+    [UINTEGER] = Numeric
+    ftInteger = Numeric
+    SmallInteger = Numeric
+    SmallInt = Numeric
+    CurrencyDB = Numeric
+    T_INT = Numeric
+    [Double] = Numeric
+    IntType = Numeric
+    dtInteger = Numeric
     VarChar = 16
+    [String] = VarChar
+    Text = VarChar
+    nvarchar = VarChar
+    VARCHAR2 = VarChar
+    s = VarChar
+    adVarChar = VarChar
+    ftString = VarChar
+    DbString = VarChar
+    DBVarChar = VarChar
+    str = VarChar
+    T_VARCHAR = VarChar
+    dtString = VarChar
     DateTime = 6
+    [Date] = DateTime
+    DbDate = DateTime
+    adDate = DateTime
+    DTTM = DateTime
+    ftDate = DateTime
+    DateTimeType = DateTime
+    TimeStamp = DateTime
+    dt = DateTime
+    dte = DateTime
+    T_DATETIME = DateTime
+    dtDateTime = DateTime
+    DateText = DateTime
+    DbDateTime = DateTime
     Character = 2
+    [CHAR] = Character
+    DbChar = Character
+    Chars = Character
+    AnsiStringFixedLength = Character
+    chr = Character
+    adChar = Character
+    [Byte] = Character
+    [Boolean] = Character
+    YesNo = Character
+    dtCharBoolean = Character
     Blob = 1
+    BINARY = Blob
+    LongBlob = Blob
+    AnsiString = Blob
     Bool = 3
+    Bit = Bool
+    CHAR_1 = Bool
 End Enum
 
 Public Enum OperatorType
     otEquals = 0
+    Equal = otEquals
+    Equals = otEquals
+    EqualTo = otEquals
+    IsEqualTo = otEquals
+    [Is] = otEquals
+    [And] = otEquals
+    otEqual = otEquals
+    etEqual = otEquals
+    NotSet = otEquals
+    All = otEquals
+    IsBlank = otEquals
     otNotEquals = 1
+    NotEqual = otNotEquals
+    NotEquals = otNotEquals
+    NotEqualTo = otNotEquals
+    Not_Equal = otNotEquals
+    DoesNotEqual = otNotEquals
+    NOT_EQUAL_TO = otNotEquals
     otLike = 2
+    [Like] = otLike
+    StartsWith = otLike
+    StartWith = otLike
+    BeginsWith = otLike
+    Matches = otLike
     otIn = 3
+    [IN] = otIn
+    InList = otIn
+    IsOneOf = otIn
+    EqualsOneOf = otIn
+    IsInList = otIn
+    IsInArray = otIn
     otNotIn = 4
     otLessThan = 5
+    LessThan = otLessThan
     otLessThanOrEqualTo = 6
+    LessThanOrEqual = otLessThanOrEqualTo
+    LessThanOrEqualTo = otLessThanOrEqualTo
+    LessThanOrEquals = otLessThanOrEqualTo
+    LessThanEqual = otLessThanOrEqualTo
+    LessThanEqualTo = otLessThanOrEqualTo
+    LessOrEqual = otLessThanOrEqualTo
+    LessEqual = otLessThanOrEqualTo
+    LessEqualThan = otLessThanOrEqualTo
+    Less_Or_Equal = otLessThanOrEqualTo
+    Less_Than_Equal_To = otLessThanOrEqualTo
+    Less_Than_or_Equal = otLessThanOrEqualTo
     otGreaterThan = 7
+    GreaterThan = otGreaterThan
+    Greater = otGreaterThan
     otGreaterThanOrEqualTo = 8
+    GreaterThanOrEqual = otGreaterThanOrEqualTo
+    GreaterThanOrEqualTo = otGreaterThanOrEqualTo
+    GreaterThanOrEquals = otGreaterThanOrEqualTo
+    GreaterThanEqual = otGreaterThanOrEqualTo
+    GreaterThanEqualTo = otGreaterThanOrEqualTo
+    GreaterThanEq = otGreaterThanOrEqualTo
+    GreaterOrEqual = otGreaterThanOrEqualTo
+    GreaterEqual = otGreaterThanOrEqualTo
+    GreaterEqualTo = otGreaterThanOrEqualTo
+    GreaterEqualThan = otGreaterThanOrEqualTo
+    Greater_Or_Equal = otGreaterThanOrEqualTo
+    Greater_Than_Equal_To = otGreaterThanOrEqualTo
+    Greater_Than_or_Equal = otGreaterThanOrEqualTo
     otSoundsLike = 9
     otBetween = 10
     otIsNull = 11
+    IsNull = otIsNull
+    Is_Null = otIsNull
     otIsNotNull = 12
+    IsNotNull = otIsNotNull
+    Is_Not_Null = otIsNotNull
+    [IsNot] = otIsNotNull
+    [Not] = otIsNotNull
+    Exists = otIsNotNull
 End Enum
 
 Public Enum ComparerType
     ctNone = 0
+    None = ctNone
+    NotApplicable = ctNone
+    OpenParenthesis = ctNone
     ctAnd = 1
+    [And] = ctAnd
+    And_ = ctAnd
+    [AndAlso] = ctAnd
+    AndOp = ctAnd
+    AndConditional = ctAnd
+    AndComparer = ctAnd
+    AndOperator = ctAnd
+    AndX = ctAnd
+    AndItem = ctAnd
+    etAND = ctAnd
+    AndSoOn = ctAnd
+    AndCondition = ctAnd
+    AndWith = ctAnd
+    AndCompare = ctAnd
+    AndClause = ctAnd
+    AND_Operator = ctAnd
+    Add = ctAnd
+    Last = ctAnd
+    Equal = ctAnd
+    Equals = ctAnd
+    EqualTo = ctAnd
+    NotEqual = ctAnd
+    IsNull = ctAnd
     ctOr = 2
+    [Or] = ctOr
+    Or_ = ctOr
+    [OrElse] = ctOr
+    LogicalOr = ctOr
+    OrX = ctOr
+    OrEqual = ctOr
+    etOR = ctOr
+    DisjunctiveFilters = ctOr
 End Enum
 
 Public Enum SortDirection
     sdAscending = 0
+    Ascending = sdAscending
+    Asc = sdAscending
+    Ascend = sdAscending
+    fAscending = sdAscending
+    etAscending = sdAscending
+    OrderBy_Ascending = sdAscending
+    AscendingNull = sdAscending
     sdDescending = 1
+    Descending = sdDescending
+    Desc = sdDescending
 End Enum
 
 ''' <summary>
@@ -50,6 +217,7 @@ End Enum
 Public Enum ParameterDirection
     Input = 1
     Ouput = 2
+    Output = Ouput
     InputOutput = 3
     ReturnValue = 6
 End Enum

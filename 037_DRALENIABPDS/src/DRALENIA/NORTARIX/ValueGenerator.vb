@@ -67,16 +67,59 @@ Public Class ValueGenerator
 #Region "Enumerations"
     Public Enum Mode
         Insert
+        Add = Insert
+        AddNew = Insert
+        Create = Insert
+        CreateOnly = Insert
+        OnCreate = Insert
+        OnInsert = Insert
+        OnInsertOnly = Insert
+        InsertOnly = Insert
+        InsertAction = Insert
+        [New] = Insert
+        Read = Insert
+        Load = Insert
+        Post = Insert
+        Database = Insert
+        AutoIncrement = Insert
+        NonKey = Insert
         Update
         ''' <summary>
         ''' Not a flag combination: Insert Or Update gives 1 (Update), not 2, so compare against
         ''' this member directly.
         ''' </summary>
         InsertandUpdate
+        Always = InsertandUpdate
     End Enum
     Public Enum Method
         StoredProcedure
+        StoredProc = StoredProcedure
+        Stored_Procedure = StoredProcedure
+        STORED_PROC_FIELD = StoredProcedure
+        SPROC = StoredProcedure
+        Proc = StoredProcedure
+        Procedure = StoredProcedure
+        BySPCall = StoredProcedure
+        [Function] = StoredProcedure
+        Function_ = StoredProcedure
+        Function_Call = StoredProcedure
+        ByFunction = StoredProcedure
+        CallDBFunction = StoredProcedure
+        SequenceFunction = StoredProcedure
+        Sequence = StoredProcedure
+        Sql = StoredProcedure
+        DataBase = StoredProcedure
+        GetDatabaseGeneratedKey = StoredProcedure
+        ManagedDB2 = StoredProcedure
+        KeyGenerator = StoredProcedure
+        Incremental = StoredProcedure
+        Custom = StoredProcedure
+        ByMethod = StoredProcedure
+        Data = StoredProcedure
+        Mapping = StoredProcedure
+        ValueGenerator = StoredProcedure
         ClientFunction
+        Application = ClientFunction
     End Enum
 #End Region
 End Class
