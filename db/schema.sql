@@ -1,0 +1,25 @@
+-- db/schema.sql: the WIC database. The SQL Server stand-in (stubs/SqlServer, SqlServerStandIn.exe) makes a
+-- database file from this script when the file is missing. T-SQL table definitions that SQLite also takes; the
+-- stand-in compares text columns without regard to case, as SQL Server's default collation does.
+-- One table per TableName of the FieldMappings classes, with the columns, types and keys of the mapping.
+
+-- SEQNUMBERS: the key table GetNextValue draws from; one row per KeyCode holding the last number handed out
+-- (041 Mapping/SequenceNumberMapping.vb; it has no audit columns).
+CREATE TABLE SEQNUMBERS (
+    KEYCODE varchar(30) NOT NULL PRIMARY KEY,
+    LASTNUMBERUSED int NOT NULL DEFAULT 0
+);
+
+-- Address (046 WIC/Common/Mapping/AddressMapping.vb); AddressID comes from GetNextValue 'Address'.
+CREATE TABLE Address (
+    AddressID int NOT NULL PRIMARY KEY,
+    Address1 varchar(50) NULL,
+    Address2 varchar(50) NULL,
+    City varchar(30) NULL,
+    StateCd varchar(2) NULL,
+    ZIPCode varchar(9) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL
+);

@@ -1,0 +1,112 @@
+' SqlServerStandIn: a plain stand-in of the SQL Server database server for this project's runs and tests.
+' Program: reads the settings, listens on 127.0.0.1 and runs one TdsSession per client connection.
+
+Module Program
+
+    Public Port As Integer = 14330
+    Public Login As String = "wic"
+    Public Password As String = "wic"
+    Public DefaultDatabase As String = "WIC"
+    Public DataFolder As String
+    Public DbFolder As String
+    Public Trace As Boolean
+
+    Private ReadOnly CreateLock As New Object
+    Private ReadOnly LogLock As New Object
+
+    ''' <summary>
+    ''' Usage: mono SqlServerStandIn.exe [-port N] [-data DIR] [-db DIR] [-trace]
+    ''' Settings come from SqlServerStandIn.exe.config; folders there are relative to the program's folder, folders
+    ''' on the command line to the current folder. The first line printed names the port it listens on.
+    ''' </summary>
+    Public Function Main(ByVal args() As String) As Integer
+        Dim s = System.Configuration.ConfigurationManager.AppSettings
+        Dim home As String = AppDomain.CurrentDomain.BaseDirectory
+        If s("Port") <> "" Then Port = CInt(s("Port"))
+        If s("Login") IsNot Nothing Then Login = s("Login")
+        If s("Password") IsNot Nothing Then Password = s("Password")
+        If s("DefaultDatabase") <> "" Then DefaultDatabase = s("DefaultDatabase")
+        DataFolder = If(s("DataFolder"), "data")
+        DbFolder = If(s("DbFolder"), "../db")
+        Trace = String.Equals(s("Trace"), "true", StringComparison.OrdinalIgnoreCase)
+
+        Dim i As Integer = 0
+        While i < args.Length
+            Dim a As String = args(i).TrimStart("-"c, "/"c).ToLowerInvariant()
+            Dim v As String = If(i + 1 < args.Length, args(i + 1), "")
+            Select Case a
+                Case "port", "p" : Port = CInt(v) : i += 1
+                Case "data" : DataFolder = Path.GetFullPath(v) : i += 1
+                Case "db" : DbFolder = Path.GetFullPath(v) : i += 1
+                Case "trace" : Trace = True
+                Case Else
+                    Console.Error.WriteLine("usage: SqlServerStandIn.exe [-port N] [-data DIR] [-db DIR] [-trace]")
+                    Return 2
+            End Select
+            i += 1
+        End While
+        DataFolder = Path.GetFullPath(Path.Combine(home, DataFolder))
+        DbFolder = Path.GetFullPath(Path.Combine(home, DbFolder))
+        Directory.CreateDirectory(DataFolder)
+        SqlFunctions.Register()
+
+        Dim listener As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, Port)
+        listener.Start()
+        Port = CType(listener.LocalEndpoint, System.Net.IPEndPoint).Port   ' -port 0 takes a free port
+        Console.WriteLine("SqlServerStandIn listening on 127.0.0.1," & Port & "; data in " & DataFolder & "; schema and procedures in " & DbFolder)
+        Console.Out.Flush()
+        Do
+            Dim client = listener.AcceptTcpClient()
+            Dim session As New TdsSession(client)
+            Dim t As New System.Threading.Thread(AddressOf session.Run)
+            t.IsBackground = True
+            t.Start()
+        Loop
+    End Function
+
+    ''' <summary>
+    ''' Opens the SQLite file of a database, making it from schema.sql (in WAL mode, so that readers do not wait
+    ''' for writers) when it is missing.
+    ''' </summary>
+    Public Function OpenDatabase(ByVal name As String) As SqliteConnection
+        Dim file As String = Path.Combine(DataFolder, name & ".db")
+        SyncLock CreateLock
+            If Not System.IO.File.Exists(file) Then
+                Try
+                    Using conn As New SqliteConnection("Data Source=" & file & ";Version=3;")
+                        conn.Open()
+                        Exec(conn, "PRAGMA journal_mode=WAL")
+                        Dim schema As String = Path.Combine(DbFolder, "schema.sql")
+                        If System.IO.File.Exists(schema) Then
+                            Dim eng As New Engine(conn, name)
+                            eng.RunSchema(System.IO.File.ReadAllText(schema))
+                        End If
+                    End Using
+                Catch
+                    SqliteConnection.ClearAllPools()
+                    For Each f In {file, file & "-wal", file & "-shm"}
+                        System.IO.File.Delete(f)
+                    Next
+                    Throw
+                End Try
+                Log("made database " & file)
+            End If
+        End SyncLock
+        Dim c As New SqliteConnection("Data Source=" & file & ";Version=3;")
+        c.Open()
+        Return c
+    End Function
+
+    Public Sub Exec(ByVal conn As SqliteConnection, ByVal sql As String)
+        Using cmd As New SqliteCommand(sql, conn)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Public Sub Log(ByVal text As String)
+        SyncLock LogLock
+            Console.WriteLine(Date.Now.ToString("HH:mm:ss.fff") & " " & text)
+        End SyncLock
+    End Sub
+
+End Module

@@ -1,0 +1,639 @@
+' SqlServerStandIn: a plain stand-in of the SQL Server database server for this project's runs and tests.
+' TSql: reads T-SQL into tokens, splits a batch into statements, and rewrites token by token only what SQLite
+' does not take: owner prefixes (dbo.), [names], TOP n, ISNULL, LEFT/RIGHT, CONVERT and CAST, the date-part
+' argument of DATEADD/DATEDIFF/DATEPART, + on strings, SCOPE_IDENTITY/@@IDENTITY, table hints, INSERT without INTO.
+
+Friend Enum TK
+    Space
+    Word
+    Quoted
+    Str
+    Num
+    Var
+    SysVar
+    Op
+    LParen
+    RParen
+    Comma
+    Semi
+    Dot
+End Enum
+
+Friend Class Tok
+    Public Kind As TK
+    Public Text As String
+
+    Public Sub New(ByVal kind As TK, ByVal text As String)
+        Me.Kind = kind
+        Me.Text = text
+    End Sub
+
+    ''' <summary>The word in upper case; "" for other tokens.</summary>
+    Public ReadOnly Property Up As String
+        Get
+            Return If(Kind = TK.Word, Text.ToUpperInvariant(), "")
+        End Get
+    End Property
+
+    ''' <summary>A name without its quotes.</summary>
+    Public ReadOnly Property Name As String
+        Get
+            If Kind = TK.Quoted Then Return Text.Substring(1, Text.Length - 2).Replace("""""", """")
+            Return Text
+        End Get
+    End Property
+
+    Public Function Isw(ByVal ParamArray words() As String) As Boolean
+        If Kind <> TK.Word Then Return False
+        Return words.Contains(Up)
+    End Function
+
+    Public ReadOnly Property IsName As Boolean
+        Get
+            Return Kind = TK.Word OrElse Kind = TK.Quoted
+        End Get
+    End Property
+End Class
+
+''' <summary>What the rewriter asks of the session: column and variable types, the transaction count.</summary>
+Friend Interface IRewriteContext
+    Function IsTextColumn(ByVal name As String) As Boolean
+    Function IsTextVar(ByVal name As String) As Boolean
+    ReadOnly Property TranCount As Integer
+End Interface
+
+Friend Module TSql
+
+    Private ReadOnly Hints As String() = {"NOLOCK", "ROWLOCK", "UPDLOCK", "HOLDLOCK", "READPAST", "READUNCOMMITTED",
+        "READCOMMITTED", "TABLOCK", "TABLOCKX", "XLOCK", "PAGLOCK", "NOWAIT", "SERIALIZABLE", "REPEATABLEREAD"}
+    Private ReadOnly TextTypes As String() = {"CHAR", "VARCHAR", "NCHAR", "NVARCHAR", "TEXT", "NTEXT", "SYSNAME", "UNIQUEIDENTIFIER"}
+    Private ReadOnly NotOperand As String() = {"SELECT", "WHERE", "AND", "OR", "NOT", "THEN", "ELSE", "WHEN", "ON", "SET",
+        "RETURN", "IN", "IS", "LIKE", "BY", "AS", "CASE", "VALUES", "FROM", "HAVING", "BETWEEN", "PRINT", "IF", "EXISTS"}
+    Private ReadOnly StringFunctions As String() = {"LTRIM", "RTRIM", "TRIM", "UPPER", "LOWER", "SUBSTR", "SUBSTRING",
+        "REPLACE", "TSQL_LEFT", "TSQL_RIGHT", "CHAR", "NCHAR", "SPACE", "REPLICATE", "STR", "DATENAME", "NEWID"}
+
+    Private Function IsWordChar(ByVal c As Char) As Boolean
+        Return Char.IsLetterOrDigit(c) OrElse c = "_"c OrElse c = "$"c OrElse c = "#"c OrElse c = "@"c
+    End Function
+
+    Public Function Tokenize(ByVal sql As String) As List(Of Tok)
+        Dim r As New List(Of Tok)
+        Dim i As Integer = 0
+        Dim n As Integer = sql.Length
+        While i < n
+            Dim c As Char = sql(i)
+            Dim nx As Char = If(i + 1 < n, sql(i + 1), ChrW(0))
+            Dim j As Integer = i + 1
+            If Char.IsWhiteSpace(c) Then
+                While j < n AndAlso Char.IsWhiteSpace(sql(j))
+                    j += 1
+                End While
+                r.Add(New Tok(TK.Space, sql.Substring(i, j - i)))
+            ElseIf c = "-"c AndAlso nx = "-"c Then
+                While j < n AndAlso sql(j) <> ChrW(10)
+                    j += 1
+                End While
+                r.Add(New Tok(TK.Space, " "))
+            ElseIf c = "/"c AndAlso nx = "*"c Then
+                j = sql.IndexOf("*/", i + 2, StringComparison.Ordinal)
+                j = If(j < 0, n, j + 2)
+                r.Add(New Tok(TK.Space, " "))
+            ElseIf c = "'"c OrElse ((c = "N"c OrElse c = "n"c) AndAlso nx = "'"c) Then
+                Dim s As Integer = If(c = "'"c, i, i + 1)
+                j = s + 1
+                Do
+                    If j >= n Then Throw New SqlError(105, "Unclosed quotation mark after the character string '" & sql.Substring(s + 1) & "'.")
+                    If sql(j) = "'"c Then
+                        If j + 1 < n AndAlso sql(j + 1) = "'"c Then j += 2 Else Exit Do
+                    Else
+                        j += 1
+                    End If
+                Loop
+                j += 1
+                r.Add(New Tok(TK.Str, sql.Substring(s, j - s)))
+            ElseIf c = "["c Then
+                Dim sb As New StringBuilder("""")
+                While j < n
+                    If sql(j) = "]"c Then
+                        If j + 1 < n AndAlso sql(j + 1) = "]"c Then
+                            sb.Append("]"c)
+                            j += 2
+                            Continue While
+                        End If
+                        j += 1
+                        Exit While
+                    End If
+                    sb.Append(If(sql(j) = """"c, """""", sql(j).ToString()))
+                    j += 1
+                End While
+                r.Add(New Tok(TK.Quoted, sb.Append(""""c).ToString()))
+            ElseIf c = """"c Then
+                While j < n
+                    If sql(j) = """"c Then
+                        If j + 1 < n AndAlso sql(j + 1) = """"c Then
+                            j += 2
+                            Continue While
+                        End If
+                        Exit While
+                    End If
+                    j += 1
+                End While
+                j = Math.Min(j + 1, n)
+                r.Add(New Tok(TK.Quoted, sql.Substring(i, j - i)))
+            ElseIf c = "@"c Then
+                Dim kind As TK = If(nx = "@"c, TK.SysVar, TK.Var)
+                If kind = TK.SysVar Then j += 1
+                While j < n AndAlso IsWordChar(sql(j))
+                    j += 1
+                End While
+                r.Add(New Tok(kind, sql.Substring(i, j - i)))
+            ElseIf c = "0"c AndAlso (nx = "x"c OrElse nx = "X"c) Then
+                j = i + 2
+                While j < n AndAlso Uri.IsHexDigit(sql(j))
+                    j += 1
+                End While
+                Dim hex As String = sql.Substring(i + 2, j - i - 2)
+                If hex.Length Mod 2 = 1 Then hex = "0" & hex
+                r.Add(New Tok(TK.Num, "X'" & hex & "'"))
+            ElseIf Char.IsDigit(c) OrElse (c = "."c AndAlso Char.IsDigit(nx)) Then
+                While j < n AndAlso (Char.IsDigit(sql(j)) OrElse sql(j) = "."c)
+                    j += 1
+                End While
+                If j + 1 < n AndAlso (sql(j) = "e"c OrElse sql(j) = "E"c) AndAlso (Char.IsDigit(sql(j + 1)) OrElse sql(j + 1) = "+"c OrElse sql(j + 1) = "-"c) Then
+                    j += 2
+                    While j < n AndAlso Char.IsDigit(sql(j))
+                        j += 1
+                    End While
+                End If
+                r.Add(New Tok(TK.Num, sql.Substring(i, j - i)))
+            ElseIf Char.IsLetter(c) OrElse c = "_"c OrElse c = "#"c Then
+                While j < n AndAlso IsWordChar(sql(j))
+                    j += 1
+                End While
+                r.Add(New Tok(TK.Word, sql.Substring(i, j - i)))
+            Else
+                Select Case c
+                    Case "("c : r.Add(New Tok(TK.LParen, "("))
+                    Case ")"c : r.Add(New Tok(TK.RParen, ")"))
+                    Case ","c : r.Add(New Tok(TK.Comma, ","))
+                    Case ";"c : r.Add(New Tok(TK.Semi, ";"))
+                    Case "."c : r.Add(New Tok(TK.Dot, "."))
+                    Case Else
+                        Dim two As String = c & nx
+                        If {"<>", "!=", "<=", ">=", "||", "!<", "!>", "+=", "-="}.Contains(two) Then
+                            j = i + 2
+                            r.Add(New Tok(TK.Op, If(two = "!<", ">=", If(two = "!>", "<=", two))))
+                        Else
+                            r.Add(New Tok(TK.Op, c.ToString()))
+                        End If
+                End Select
+            End If
+            i = j
+        End While
+        Return r
+    End Function
+
+    Public Function Join(ByVal L As IEnumerable(Of Tok)) As String
+        Dim sb As New StringBuilder
+        For Each t In L
+            sb.Append(t.Text)
+        Next
+        Return sb.ToString()
+    End Function
+
+    Public Function FirstWord(ByVal L As List(Of Tok), Optional ByVal nth As Integer = 0) As String
+        For Each t In L
+            If t.Kind <> TK.Space Then
+                If nth = 0 Then Return t.Up
+                nth -= 1
+            End If
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>The statement's tokens after its first word (and the nth after it).</summary>
+    Public Function Rest(ByVal L As List(Of Tok), Optional ByVal skip As Integer = 1) As List(Of Tok)
+        Dim i As Integer = -1
+        For k = 1 To skip
+            i = NextSig(L, i)
+        Next
+        Return L.Skip(i + 1).ToList()
+    End Function
+
+    Public Function NextSig(ByVal L As List(Of Tok), ByVal i As Integer) As Integer
+        i += 1
+        While i < L.Count AndAlso L(i).Kind = TK.Space
+            i += 1
+        End While
+        Return i
+    End Function
+
+    Public Function PrevSig(ByVal L As List(Of Tok), ByVal i As Integer) As Integer
+        i -= 1
+        While i >= 0 AndAlso L(i).Kind = TK.Space
+            i -= 1
+        End While
+        Return i
+    End Function
+
+    Public Function MatchParen(ByVal L As List(Of Tok), ByVal open As Integer) As Integer
+        Dim d As Integer = 0
+        For k = open To L.Count - 1
+            If L(k).Kind = TK.LParen Then d += 1
+            If L(k).Kind = TK.RParen Then
+                d -= 1
+                If d = 0 Then Return k
+            End If
+        Next
+        Throw New SqlError(102, "Incorrect syntax near '('.")
+    End Function
+
+    Private Function MatchParenBack(ByVal L As List(Of Tok), ByVal close As Integer) As Integer
+        Dim d As Integer = 0
+        For k = close To 0 Step -1
+            If L(k).Kind = TK.RParen Then d += 1
+            If L(k).Kind = TK.LParen Then
+                d -= 1
+                If d = 0 Then Return k
+            End If
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>Splits a list at its commas outside parentheses.</summary>
+    Public Function SplitCommas(ByVal L As List(Of Tok)) As List(Of List(Of Tok))
+        Dim r As New List(Of List(Of Tok))
+        Dim cur As New List(Of Tok)
+        Dim d As Integer = 0
+        For Each t In L
+            If t.Kind = TK.LParen Then d += 1
+            If t.Kind = TK.RParen Then d -= 1
+            If t.Kind = TK.Comma AndAlso d = 0 Then
+                r.Add(cur)
+                cur = New List(Of Tok)
+            Else
+                cur.Add(t)
+            End If
+        Next
+        If cur.Any(Function(x) x.Kind <> TK.Space) OrElse r.Count > 0 Then r.Add(cur)
+        Return r
+    End Function
+
+    ''' <summary>
+    ''' Splits a batch into statements: at semicolons and GO, and where a word that starts a statement stands
+    ''' outside parentheses and CASE (SELECT after INSERT ... VALUES (...), SET after UPDATE ... SET, and so on).
+    ''' </summary>
+    Public Function SplitStatements(ByVal toks As List(Of Tok)) As List(Of List(Of Tok))
+        Dim result As New List(Of List(Of Tok))
+        Dim cur As New List(Of Tok)
+        Dim curKw As String = ""
+        Dim depth, caseDepth As Integer
+        Dim hasValues, hasSet As Boolean
+        Dim prev As Tok = Nothing
+        Dim flush = Sub()
+                        If cur.Any(Function(x) x.Kind <> TK.Space) Then result.Add(cur)
+                        cur = New List(Of Tok)
+                        curKw = ""
+                        hasValues = False
+                        hasSet = False
+                    End Sub
+        For Each t In toks
+            If t.Kind = TK.LParen Then depth += 1
+            If t.Kind = TK.RParen Then depth -= 1
+            If depth = 0 AndAlso t.Kind = TK.Semi Then
+                flush()
+                Continue For
+            End If
+            If depth = 0 AndAlso t.Kind = TK.Word Then
+                Dim u As String = t.Up
+                If u = "CASE" Then
+                    caseDepth += 1
+                ElseIf u = "END" AndAlso caseDepth > 0 Then
+                    caseDepth -= 1
+                ElseIf caseDepth = 0 AndAlso curKw <> "" AndAlso StartsStatement(u, curKw, prev, hasValues, hasSet) Then
+                    flush()
+                End If
+                If u = "GO" AndAlso curKw = "" Then
+                    flush()
+                    Continue For
+                End If
+                If u = "VALUES" Then hasValues = True
+                If u = "SET" Then hasSet = True
+                If curKw = "" Then curKw = u
+            End If
+            cur.Add(t)
+            If t.Kind <> TK.Space Then prev = t
+        Next
+        flush()
+        Return result
+    End Function
+
+    Private Function StartsStatement(ByVal u As String, ByVal curKw As String, ByVal prev As Tok, ByVal hasValues As Boolean, ByVal hasSet As Boolean) As Boolean
+        If curKw = "CREATE" OrElse curKw = "ALTER" Then Return False
+        Dim p As String = If(prev Is Nothing, "", prev.Up)
+        Select Case u
+            Case "SELECT"
+                If curKw = "INSERT" AndAlso Not hasValues Then Return False
+                If curKw = "WITH" Then Return False
+                Return Not {"UNION", "ALL", "EXCEPT", "INTERSECT"}.Contains(p)
+            Case "SET"
+                Return curKw <> "UPDATE" OrElse hasSet
+            Case "INSERT", "UPDATE", "DELETE"
+                Return p <> "ON" AndAlso p <> "FOR"
+            Case "DECLARE", "EXEC", "EXECUTE", "RETURN", "PRINT", "IF", "ELSE", "WHILE", "BEGIN", "END", "COMMIT",
+                 "ROLLBACK", "SAVE", "USE", "TRUNCATE", "DROP", "CREATE", "ALTER", "GO"
+                Return True
+        End Select
+        Return False
+    End Function
+
+    Private Function W(ByVal text As String) As Tok
+        Return New Tok(TK.Word, text)
+    End Function
+
+    ''' <summary>Rewrites one statement into the SQLite form.</summary>
+    Public Function Rewrite(ByVal src As List(Of Tok), ByVal ctx As IRewriteContext) As String
+        Dim L As New List(Of Tok)(src)
+        Dim limits As New List(Of KeyValuePair(Of Integer, String))
+        Dim depth As Integer = 0
+        Dim isCreateTable As Boolean = FirstWord(L) = "CREATE" AndAlso FirstWord(L, 1) = "TABLE"
+        Dim i As Integer = 0
+        While i < L.Count
+            Dim t As Tok = L(i)
+            Dim nx As Integer = NextSig(L, i)
+            Dim nt As Tok = If(nx < L.Count, L(nx), Nothing)
+            Dim pv As Integer = PrevSig(L, i)
+            Select Case t.Kind
+                Case TK.LParen
+                    If nt IsNot Nothing AndAlso nt.Isw(Hints) Then
+                        ' table hints: WITH (NOLOCK) or (NOLOCK)
+                        Dim close As Integer = MatchParen(L, i)
+                        Dim start As Integer = If(pv >= 0 AndAlso L(pv).Isw("WITH"), pv, i)
+                        L.RemoveRange(start, close - start + 1)
+                        i = start
+                        Continue While
+                    End If
+                    If nt IsNot Nothing AndAlso nt.Isw("MAX") AndAlso NextSig(L, nx) < L.Count AndAlso L(NextSig(L, nx)).Kind = TK.RParen Then
+                        L.RemoveRange(i, NextSig(L, nx) - i + 1)   ' varchar(max) -> varchar
+                        Continue While
+                    End If
+                    depth += 1
+                Case TK.RParen
+                    For k = limits.Count - 1 To 0 Step -1
+                        If limits(k).Key = depth Then
+                            L.Insert(i, New Tok(TK.Space, " LIMIT " & limits(k).Value & " "))
+                            limits.RemoveAt(k)
+                            i += 1
+                        End If
+                    Next
+                    depth -= 1
+                Case TK.Str
+                    L(i) = New Tok(TK.Str, NormalizeDateLiteral(t.Text))
+                Case TK.Var
+                    L(i) = New Tok(TK.Var, t.Text.ToLowerInvariant())
+                Case TK.SysVar
+                    Select Case t.Text.ToUpperInvariant()
+                        Case "@@IDENTITY" : L(i) = W("last_insert_rowid()")
+                        Case "@@ROWCOUNT" : L(i) = W("changes()")
+                        Case "@@TRANCOUNT" : L(i) = New Tok(TK.Num, ctx.TranCount.ToString())
+                        Case "@@ERROR", "@@FETCH_STATUS" : L(i) = New Tok(TK.Num, "0")
+                        Case "@@SPID" : L(i) = New Tok(TK.Num, "51")
+                        Case "@@VERSION", "@@SERVERNAME" : L(i) = New Tok(TK.Str, "'SqlServerStandIn'")
+                        Case Else : Throw New SqlError(137, "Must declare the scalar variable """ & t.Text & """.")
+                    End Select
+                Case TK.Word, TK.Quoted
+                    If t.Name.Equals("dbo", StringComparison.OrdinalIgnoreCase) AndAlso i + 1 < L.Count AndAlso L(i + 1).Kind = TK.Dot Then
+                        ' owner prefix: dbo.X and db.dbo.X become X
+                        L.RemoveRange(i, 2)
+                        If i >= 2 AndAlso L(i - 1).Kind = TK.Dot AndAlso L(i - 2).IsName Then
+                            L.RemoveRange(i - 2, 2)
+                            i -= 2
+                        End If
+                        Continue While
+                    End If
+                    If i + 2 < L.Count AndAlso L(i + 1).Kind = TK.Dot AndAlso L(i + 2).Kind = TK.Dot Then
+                        L.RemoveRange(i, 3)   ' db..X
+                        Continue While
+                    End If
+                    If t.Kind = TK.Word AndAlso Not (pv >= 0 AndAlso L(pv).Kind = TK.Dot) Then
+                        Dim u As String = t.Up
+                        If nt IsNot Nothing AndAlso nt.Kind = TK.LParen Then
+                            Select Case u
+                                Case "ISNULL" : L(i) = W("ifnull")
+                                Case "LEFT" : L(i) = W("tsql_left")
+                                Case "RIGHT" : L(i) = W("tsql_right")
+                                Case "SCOPE_IDENTITY" : L(i) = W("last_insert_rowid")
+                                Case "DATEADD", "DATEDIFF", "DATEPART", "DATENAME"
+                                    Dim a As Integer = NextSig(L, nx)
+                                    If a < L.Count AndAlso L(a).Kind = TK.Word Then L(a) = New Tok(TK.Str, "'" & L(a).Text.ToLowerInvariant() & "'")
+                                Case "CONVERT"
+                                    Dim close As Integer = MatchParen(L, nx)
+                                    Dim c As Integer = nx + 1
+                                    Dim d As Integer = 0
+                                    While c < close AndAlso Not (d = 0 AndAlso L(c).Kind = TK.Comma)
+                                        If L(c).Kind = TK.LParen Then d += 1
+                                        If L(c).Kind = TK.RParen Then d -= 1
+                                        c += 1
+                                    End While
+                                    Dim typ As String = Join(L.GetRange(nx + 1, c - nx - 1)).Trim()
+                                    L.RemoveRange(nx + 1, c - nx - 1)
+                                    L.Insert(nx + 1, New Tok(TK.Str, "'" & typ & "'"))
+                                    L(i) = W("tsql_convert")
+                                Case "CAST"
+                                    Dim close As Integer = MatchParen(L, nx)
+                                    Dim asIdx As Integer = -1
+                                    Dim d As Integer = 0
+                                    For k = nx + 1 To close - 1
+                                        If L(k).Kind = TK.LParen Then d += 1
+                                        If L(k).Kind = TK.RParen Then d -= 1
+                                        If d = 0 AndAlso L(k).Isw("AS") Then asIdx = k
+                                    Next
+                                    If asIdx > 0 Then
+                                        Dim typ As String = Join(L.GetRange(asIdx + 1, close - asIdx - 1)).Trim()
+                                        L.RemoveRange(asIdx, close - asIdx)
+                                        L.Insert(nx + 1, New Tok(TK.Str, "'" & typ & "'"))
+                                        L.Insert(nx + 2, New Tok(TK.Comma, ","))
+                                        L(i) = W("tsql_convert")
+                                    End If
+                            End Select
+                        Else
+                            Select Case u
+                                Case "TOP"
+                                    If pv >= 0 AndAlso L(pv).Isw("SELECT", "DISTINCT", "ALL") AndAlso nt IsNot Nothing Then
+                                        Dim last As Integer = nx
+                                        Dim lim As String = nt.Text
+                                        If nt.Kind = TK.LParen Then
+                                            last = MatchParen(L, nx)
+                                            lim = Join(L.GetRange(nx, last - nx + 1))
+                                        End If
+                                        Dim p2 As Integer = NextSig(L, last)
+                                        If p2 < L.Count AndAlso L(p2).Isw("PERCENT") Then last = p2
+                                        L.RemoveRange(i, last - i + 1)
+                                        limits.Add(New KeyValuePair(Of Integer, String)(depth, lim))
+                                        Continue While
+                                    End If
+                                Case "CURRENT_TIMESTAMP"
+                                    L(i) = W("getdate()")
+                                Case "INSERT"
+                                    If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("INTO", "OR") Then L.Insert(nx, W("INTO "))
+                                Case "DELETE"
+                                    If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("FROM") Then L.Insert(nx, W("FROM "))
+                            End Select
+                        End If
+                        If isCreateTable AndAlso TextTypes.Contains(u) AndAlso pv >= 0 AndAlso L(pv).IsName Then
+                            ' SQL Server compares text without regard to case: so do the stand-in's text columns.
+                            Dim after As Integer = i
+                            If nt IsNot Nothing AndAlso nt.Kind = TK.LParen Then after = MatchParen(L, nx)
+                            Dim nn As Integer = NextSig(L, after)
+                            If Not (nn < L.Count AndAlso L(nn).Isw("COLLATE")) Then L.Insert(after + 1, New Tok(TK.Space, " COLLATE NOCASE"))
+                        End If
+                    End If
+            End Select
+            i += 1
+        End While
+        For Each kv In limits
+            L.Add(New Tok(TK.Space, " LIMIT " & kv.Value))
+        Next
+        Concatenation(L, ctx)
+        Return Join(L)
+    End Function
+
+    ''' <summary>
+    ''' T-SQL joins strings with +, SQLite with ||: a chain a + b + c whose operands include a string (a literal,
+    ''' a text column, a text variable, a string function) becomes a || b || c.
+    ''' </summary>
+    Private Sub Concatenation(ByVal L As List(Of Tok), ByVal ctx As IRewriteContext)
+        Dim plus As New List(Of Integer)
+        For k = 0 To L.Count - 1
+            If L(k).Kind = TK.Op AndAlso L(k).Text = "+" Then
+                Dim p As Integer = PrevSig(L, k)
+                If p >= 0 AndAlso IsOperandEnd(L(p)) Then plus.Add(k)
+            End If
+        Next
+        If plus.Count = 0 Then Return
+        Dim mark(plus.Count - 1) As Boolean
+        Dim rightEnd(plus.Count - 1) As Integer
+        For n = 0 To plus.Count - 1
+            Dim le As Integer = PrevSig(L, plus(n))
+            Dim rs As Integer = NextSig(L, plus(n))
+            If rs >= L.Count Then Continue For
+            rightEnd(n) = OperandEnd(L, rs)
+            mark(n) = IsStringy(L, OperandStart(L, le), le, ctx) OrElse IsStringy(L, rs, rightEnd(n), ctx)
+        Next
+        For n = 1 To plus.Count - 1
+            If mark(n - 1) AndAlso NextSig(L, rightEnd(n - 1)) = plus(n) Then mark(n) = True
+        Next
+        For n = plus.Count - 2 To 0 Step -1
+            If mark(n + 1) AndAlso NextSig(L, rightEnd(n)) = plus(n + 1) Then mark(n) = True
+        Next
+        For n = 0 To plus.Count - 1
+            If mark(n) Then L(plus(n)) = New Tok(TK.Op, "||")
+        Next
+    End Sub
+
+    Private Function IsOperandEnd(ByVal t As Tok) As Boolean
+        Select Case t.Kind
+            Case TK.Quoted, TK.Str, TK.Num, TK.Var, TK.RParen : Return True
+            Case TK.Word : Return Not NotOperand.Contains(t.Up)
+        End Select
+        Return False
+    End Function
+
+    Private Function OperandStart(ByVal L As List(Of Tok), ByVal e As Integer) As Integer
+        Dim t As Tok = L(e)
+        If t.Kind = TK.RParen Then
+            Dim lp As Integer = MatchParenBack(L, e)
+            Dim p As Integer = PrevSig(L, lp)
+            If p >= 0 AndAlso L(p).Kind = TK.Word AndAlso Not NotOperand.Contains(L(p).Up) Then Return p
+            Return lp
+        End If
+        If t.Isw("END") Then
+            Dim d As Integer = 0
+            For k = e To 0 Step -1
+                If L(k).Isw("END") Then d += 1
+                If L(k).Isw("CASE") Then
+                    d -= 1
+                    If d = 0 Then Return k
+                End If
+            Next
+        End If
+        While PrevSig(L, e) >= 1 AndAlso L(PrevSig(L, e)).Kind = TK.Dot AndAlso L(PrevSig(L, e) - 1).IsName
+            e = PrevSig(L, e) - 1
+        End While
+        Return e
+    End Function
+
+    Private Function OperandEnd(ByVal L As List(Of Tok), ByVal s As Integer) As Integer
+        Dim t As Tok = L(s)
+        If t.Kind = TK.Op AndAlso (t.Text = "-" OrElse t.Text = "+") AndAlso NextSig(L, s) < L.Count Then Return OperandEnd(L, NextSig(L, s))
+        If t.Kind = TK.LParen Then Return MatchParen(L, s)
+        If t.Isw("CASE") Then
+            Dim d As Integer = 0
+            For k = s To L.Count - 1
+                If L(k).Isw("CASE") Then d += 1
+                If L(k).Isw("END") Then
+                    d -= 1
+                    If d = 0 Then Return k
+                End If
+            Next
+            Return L.Count - 1
+        End If
+        Dim n As Integer = NextSig(L, s)
+        If t.Kind = TK.Word AndAlso n < L.Count AndAlso L(n).Kind = TK.LParen Then Return MatchParen(L, n)
+        While t.IsName AndAlso s + 2 < L.Count AndAlso L(s + 1).Kind = TK.Dot AndAlso L(s + 2).IsName
+            s += 2
+        End While
+        Return s
+    End Function
+
+    Private Function IsStringy(ByVal L As List(Of Tok), ByVal a As Integer, ByVal b As Integer, ByVal ctx As IRewriteContext) As Boolean
+        If a < 0 OrElse a >= L.Count Then Return False
+        Dim t As Tok = L(a)
+        Select Case t.Kind
+            Case TK.Str : Return True
+            Case TK.Var : Return ctx.IsTextVar(t.Text)
+            Case TK.LParen
+                Dim f As Integer = NextSig(L, a)
+                Return f < b AndAlso IsStringy(L, f, OperandEnd(L, f), ctx)
+        End Select
+        If t.Isw("CASE") Then
+            For k = a To b
+                If L(k).Isw("THEN") Then
+                    Dim v As Integer = NextSig(L, k)
+                    Return IsStringy(L, v, OperandEnd(L, v), ctx)
+                End If
+            Next
+            Return False
+        End If
+        Dim n As Integer = NextSig(L, a)
+        If t.Kind = TK.Word AndAlso n < L.Count AndAlso L(n).Kind = TK.LParen Then
+            Dim f As Integer = NextSig(L, n)
+            If f >= L.Count Then Return False
+            Select Case t.Up
+                Case "TSQL_CONVERT"
+                    Dim typ As String = L(f).Text.ToUpperInvariant()
+                    Return typ.Contains("CHAR") OrElse typ.Contains("TEXT")
+                Case "IFNULL", "COALESCE", "NULLIF", "MAX", "MIN"
+                    Return IsStringy(L, f, OperandEnd(L, f), ctx)
+            End Select
+            Return StringFunctions.Contains(t.Up)
+        End If
+        If t.IsName Then Return ctx.IsTextColumn(L(b).Name)
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' The stand-in keeps dates as text 'yyyy-MM-dd HH:mm:ss.fff'; date literals the code writes ('1/15/2024',
+    ''' '2024-01-15') are brought to that form so that they compare as SQL Server compares dates.
+    ''' </summary>
+    Private ReadOnly DateLiteral As New System.Text.RegularExpressions.Regex(
+        "^'(\d{1,2}/\d{1,2}/\d{4}( \d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?( ?[AaPp][Mm])?)?|\d{4}-\d{2}-\d{2}([ T]\d{2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?)'$")
+
+    Private Function NormalizeDateLiteral(ByVal s As String) As String
+        If s.Length < 10 OrElse s.Length > 30 OrElse Not DateLiteral.IsMatch(s) Then Return s
+        Dim d As Date
+        If Date.TryParse(s.Substring(1, s.Length - 2), CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return "'" & SqlFunctions.FormatDate(d) & "'"
+        Return s
+    End Function
+
+End Module
