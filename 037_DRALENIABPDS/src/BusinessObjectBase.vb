@@ -480,7 +480,7 @@ Public Class BusinessObjectCollection
     ''' Runs a full Search, so it costs one pass over every item and raises whatever Search
     ''' raises.
     ''' </summary>
-    Public Function Contains(ByVal Filters As Filters) As Boolean
+    Public Overloads Function Contains(ByVal Filters As Filters) As Boolean
         Dim xDataObjectCollection As BusinessObjectCollection
         Try
             xDataObjectCollection = Search(Filters)

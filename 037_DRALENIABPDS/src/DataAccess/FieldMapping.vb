@@ -317,7 +317,7 @@ Namespace DataAccess
             Me.FieldType = FieldTypeEnum.ftDefault
         End Sub
 
-        Public Sub New(ByVal mappingPropertyName As String, ByVal mappingColumnName As String, ByVal columnIsPrimaryKey As Boolean, ByVal objPropertyType As String, ByVal columnDataType As DataType, ByVal columnLength As Integer, ByVal fieldtype As FieldTypeEnum, ByVal MappingGenerator As ValueGenerator)
+        Public Sub New(ByVal mappingPropertyName As String, ByVal mappingColumnName As String, Optional ByVal columnIsPrimaryKey As Boolean = False, Optional ByVal objPropertyType As String = "String", Optional ByVal columnDataType As DataType = DataType.VarChar, Optional ByVal columnLength As Integer = 0, Optional ByVal fieldtype As FieldTypeEnum = FieldTypeEnum.ftDefault, Optional ByVal MappingGenerator As ValueGenerator = Nothing)
             Me.PropertyName = mappingPropertyName
             Me.ColumnName = mappingColumnName
             Me.IsPrimaryKey = columnIsPrimaryKey

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 Partial Class BackgroundProgressDialog
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 ''' <summary>
 ''' To use this class properly you should use the following methods:
 ''' SetLabel, SetProgressRange, SetProgress.

@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 ''' <summary>
 ''' This class is designed to work with BackgroundProgressDialog.
 ''' </summary>

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 Public Class BackgroundReportProgressWorker
     Inherits BackgroundProgressWorker
 

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.ComponentModel
 Imports DRALENIA.BPDS.Base
 Imports System.Runtime.InteropServices
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 	''' <summary>
 	''' An implementation of Async-Await pattern using the BackgroundWorker
 	''' </summary>

@@ -1,7 +1,7 @@
 Imports DRALENIA.BPDS.DataAccess
 Imports System.Threading
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 	Public MustInherit Class BusinessManagerBase
 		Inherits DRALENIA.BPDS.Base.BusinessManagerBase
 		Protected mIsOffline As Boolean
@@ -14,7 +14,7 @@ Namespace RALRIVEL.Common
 		''' </summary>
 		Public Sub New(ByVal isOffline As Boolean)
 			mIsOffline = isOffline
-			Common.DBHelper.VerificationIsEnabled = Not (isOffline)
+			Me.DBHelper.VerificationIsEnabled = Not (isOffline)
 		End Sub
 
 		''' <summary>

@@ -1,7 +1,7 @@
 Imports DRALENIA.BPDS.DataAccess
 Imports System.Web
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 
     ''' <summary>
     ''' Base for mapped records that collect broken rules; Verify throws once any rule is recorded,

@@ -1,7 +1,7 @@
 Imports System
 Imports System.Data.SqlTypes
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
     ''' <summary>
     ''' Record mapped by ClassTypeMapping. Verify is empty, so nothing is checked here, and it lacks
     ''' the broken-rule helpers of BusinessObjectWithValidation.
@@ -148,7 +148,7 @@ Namespace RALRIVEL.Common
 
         Protected Overrides Sub InitObject()
             ' Mappings are assigned before Load because the values are built from them.
-            MyBase.FieldMappings = RALRIVEL.Common.Mapping.ClassTypeMapping.GetMappings()
+            MyBase.FieldMappings = WIC.Common.Mapping.ClassTypeMapping.GetMappings()
             MyBase.FieldValues.Load(MyBase.FieldMappings)
 
             mClassTypeId = 0

@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
     ''' <summary>
     ''' All members are Shared. The connection passed to the Execute methods is opened on demand and
     ''' left open.

@@ -8,7 +8,7 @@ Imports Microsoft.Office.Interop
 
 #End Region
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 
     ''' <summary>
     ''' A background worker that builds an Excel report. It copies a template or adds a workbook,

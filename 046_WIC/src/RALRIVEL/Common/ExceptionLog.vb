@@ -2,7 +2,7 @@ Imports System
 Imports System.Text
 Imports RALRIVEL.Common
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 <Serializable()> _
 Public Class ExceptionLog
     Inherits DRALENIA.BPDS.BusinessObject

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.Reflection
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 Public Class ExceptionTranslator
     Implements System.Xml.Serialization.IXmlSerializable
     Implements IDisposable

@@ -6,7 +6,7 @@ Imports System.Xml.Serialization
 Imports System.Xml.Schema
 Imports System.Runtime.InteropServices
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
     ''' <summary>
     ''' The fax class serializes itself as XML and carries the body and cover page images as Base64
     ''' text. A saved fax can therefore be loaded on another machine without the original files.

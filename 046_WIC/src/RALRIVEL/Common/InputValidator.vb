@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 ''' <summary>
 ''' Key-press filters for text boxes. A key is kept only when the text it would produce still
 ''' converts to the target type within the bounds.

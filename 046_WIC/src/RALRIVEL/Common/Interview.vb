@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 ''' <summary>
 ''' Row of the Interview table, keyed by InterviewID. The property-to-column mapping comes from
 ''' InterviewMapping.

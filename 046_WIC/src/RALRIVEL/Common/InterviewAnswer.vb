@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 
 ''' <summary>
 ''' Row of the InterviewAnswer table, keyed by InterviewID, InterviewQuestionID and

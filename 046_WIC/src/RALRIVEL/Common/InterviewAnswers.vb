@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 <Serializable()> _
 Public Class InterviewAnswers
 	Inherits DRALENIA.BPDS.BusinessObjectCollection

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 
 ''' <summary>
 ''' Row of the InterviewComment table. Its ID is obtained through the GetNextInterviewCommentID

@@ -8,7 +8,7 @@ Imports DRALENIA.BPDS.ValueGenerator
 Imports RALRIVEL.Common.Mapping
 
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 Public Class InterviewManager
 
 End Class

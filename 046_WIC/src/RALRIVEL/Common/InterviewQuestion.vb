@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 ''' <summary>
 ''' Row of the InterviewQuestion table, keyed by InterviewID and InterviewQuestionID. It refers to
 ''' InterviewText and InterviewName rows by ID.

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 
 ''' <summary>
 ''' Row of the InterviewShortAnswer table. Its ID is obtained through the

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 <Serializable()> _
 Public Class InterviewTexts
 	Inherits DRALENIA.BPDS.BusinessObjectCollection

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 ''' <summary>
 ''' Interview type codes. Each fits the 10-character InterviewType column.
 ''' </summary>

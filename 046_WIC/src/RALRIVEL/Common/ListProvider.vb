@@ -1,10 +1,10 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 	''' <summary>
 	''' This class helps to load data from lookup tables etc in webbased or windows based list-controls.
 	''' Based on the <seealso cref="System.Web.UI.WebControls.ListControl"/> 
 	''' </summary>
 	Public MustInherit Class ListProvider
-		Inherits RALRIVEL.Common.BusinessManagerBase
+		Inherits WIC.Common.BusinessManagerBase
 		Public MustOverride Function Source() As System.Collections.ICollection
 		Public MustOverride Function ValueField() As String
 		Public MustOverride Function TextField() As String

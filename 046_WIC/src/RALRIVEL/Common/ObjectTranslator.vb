@@ -9,7 +9,7 @@ Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
 
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 Public Class ObjectTranslator
     Inherits Translator
 
@@ -231,7 +231,7 @@ Public Class ObjectTranslator
     Public Shared Sub CheckForException(ByVal xml As String)
         If ExceptionTranslator.ObjectContainsException(xml) Then
             Using ot As ExceptionTranslator = New ExceptionTranslator(xml)
-                Throw ot
+                Throw CType(ot, Exception)
             End Using
         End If
     End Sub

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 ''' <summary>This represents the stream base class with added events.</summary>
 Public Class StreamWithEvents
     Inherits IO.Stream

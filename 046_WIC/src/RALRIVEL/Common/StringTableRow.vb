@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 ''' <summary>
 ''' Base for the single-text tables: an integer ID, a hash and a description, plus audit fields.
 ''' Subclasses only name their table, ID procedure and key column.

@@ -1,6 +1,6 @@
 Imports System.Threading
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 ''' <summary>
 ''' Every member locks the private list, so each call is atomic. A sequence of calls is not:
 ''' Contains followed by Add can race, which AddUnique avoids.

@@ -1,6 +1,6 @@
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 
 	Public Module modBusinessObject
 

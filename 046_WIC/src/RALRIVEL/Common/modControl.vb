@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 
 	Public Module modControl
 

@@ -3,7 +3,7 @@ Imports DRALENIA.BPDS.Base
 Imports DRALENIA.BPDS.DataAccess
 Imports System.Data.SqlClient
 Imports System.Reflection
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 Public Module modDBHelper
 
 #Region " Load data using DBHelper "

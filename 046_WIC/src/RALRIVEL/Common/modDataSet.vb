@@ -1,6 +1,6 @@
 Imports System.Data
 
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 
 	Public Module modDataSet
 

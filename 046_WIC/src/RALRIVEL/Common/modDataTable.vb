@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 Public Module modDataTable
 #Region " Sort / Filter "
     Public Sub FilterRows(ByVal dtData As DataTable, Optional ByVal RowFilter As String = Nothing)

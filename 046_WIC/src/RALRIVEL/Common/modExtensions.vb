@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common
+Namespace WIC.Common
 Public Module modExtensions
     ''' <summary>returns mm/dd/yyyy</summary>
     Public Function ToStringCVS(ByVal dt As DateTime) As String

@@ -18,6 +18,31 @@ Public Enum ClinicStatusWithLocks
     NotStateButMIMETONotAvailable = 6
     NotLocalButStateServerNotAvailable = 7
     NeitherServerAvailable = 8
+    ' The names the clinic-selection code of the programs uses (030, 011, 062).
+    OnlineLocalServer = Online
+    CheckedIn = Online
+    OffLine = OfflineLocal
+    OfflineCheckedInLocalServer = OfflineLocal
+    Active_All_Online = OfflineLocal
+    OnLineBecauseOfLocal = OfflineRemote
+    OnlineOnAnotherLocalServer = OfflineRemote
+    OnlineInUse = OfflineRemote
+    Active_down = OfflineRemote
+    OffLineBecauseOfLocal = CheckedOutLocal
+    OfflineServer = CheckedOutLocal
+    OffLineInUse = CheckedOutLocal
+    CheckedOut = CheckedOutRemote
+    CheckedInLocalServer = CheckedOutRemote
+    Restore = CheckedOutRemote
+    OffLineWhenLocalIsNotAvailable = NotStateButMIMETONotAvailable
+    OfflineMissingLocalServer = NotStateButMIMETONotAvailable
+    NoLocalServer = NotStateButMIMETONotAvailable
+    OnLineWhenStateIsNotAvailable = NotLocalButStateServerNotAvailable
+    OnlineMissingStateServer = NotLocalButStateServerNotAvailable
+    NoStateServer = NotLocalButStateServerNotAvailable
+    NotAvailable = NeitherServerAvailable
+    NeitherAvailable = NeitherServerAvailable
+    NoServerAvailable = NeitherServerAvailable
 End Enum
 
 <Serializable()> _

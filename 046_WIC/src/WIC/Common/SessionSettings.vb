@@ -100,6 +100,10 @@ Public Class SessionSettings
         Client
         WebServer
         AppServer
+        ' The configuration editor (004) calls the web server's settings Server; the local
+        ' reference data (053) calls a workstation's Extended.
+        Server = WebServer
+        Extended = Client
     End Enum
 
     Public Property InstallationType() As InstallationTypeEnum
@@ -432,10 +436,9 @@ Public Class SessionSettings
 
                 Dim str As New StreamReader(mFileName)
                 mSettings = str.ReadToEnd()
-                ' ReadToEnd has consumed the stream. The underlying stream is rewound so the
-                ' deserializer reads the file from the start.
-                str.BaseStream.Position = 0
-                settings = x.Deserialize(str)
+                ' The text just read is deserialized, so a byte-order mark at the start of the
+                ' file (which ReadToEnd has already skipped) does not reach the XML reader.
+                settings = x.Deserialize(New StringReader(mSettings))
                 str.Close()
                 str = Nothing
 
@@ -469,8 +472,7 @@ Public Class SessionSettings
                 If File.Exists(mFileName) Then
                     Dim str As New StreamReader(mFileName)
                     mSettings = str.ReadToEnd()
-                    str.BaseStream.Position = 0
-                    settings = x.Deserialize(str)
+                    settings = x.Deserialize(New StringReader(mSettings))
                     str.Close()
                     str = Nothing
                 End If

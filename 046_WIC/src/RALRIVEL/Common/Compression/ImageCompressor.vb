@@ -4,7 +4,7 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Text
 Imports System.IO
 
-Namespace RALRIVEL.Common.Compression
+Namespace WIC.Common.Compression
 
 Public Class ImageCompressor
     'As its title suggests, this class is designed to compress images into a thinner, less bulky

@@ -2,7 +2,7 @@ Imports ICSharpCode.SharpZipLib.Core
 Imports ICSharpCode.SharpZipLib.Zip
 Imports System.IO
 
-Namespace RALRIVEL.Common.Compression
+Namespace WIC.Common.Compression
 
 ''' <summary>
 ''' The progress events are driven by the AfterReadData and AfterWriteData events of the two

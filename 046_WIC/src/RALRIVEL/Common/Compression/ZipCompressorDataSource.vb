@@ -1,7 +1,7 @@
 Imports System
 Imports System.IO
 
-Namespace RALRIVEL.Common.Compression
+Namespace WIC.Common.Compression
 
 ''' <summary>
 ''' Hands a stream to ZipFile.Add. SharpZipLib calls GetSource when the update is committed, so the

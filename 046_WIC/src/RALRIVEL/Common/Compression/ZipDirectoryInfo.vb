@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports ICSharpCode
 
-Namespace RALRIVEL.Common.Compression
+Namespace WIC.Common.Compression
 
 ''' <summary>
 ''' A directory entry. FixName guarantees a trailing "/", which RelativePath relies on because it

@@ -1,6 +1,6 @@
 Imports ICSharpCode
 
-Namespace RALRIVEL.Common.Compression
+Namespace WIC.Common.Compression
 
 ''' <summary>
 ''' A file entry. Its name is normalised by FixName before the base constructor runs, and its parent

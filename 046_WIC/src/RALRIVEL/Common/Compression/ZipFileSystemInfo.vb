@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports ICSharpCode
 
-Namespace RALRIVEL.Common.Compression
+Namespace WIC.Common.Compression
 
 ''' <summary>
 ''' A zip entry that also records its parent directory, so that entries can be arranged as a tree.

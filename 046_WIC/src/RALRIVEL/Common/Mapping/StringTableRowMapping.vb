@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Common.Mapping
+Namespace WIC.Common.Mapping
 Public Class StringTableRowMapping
 	Inherits DRALENIA.BPDS.DataAccess.Base.MappingBase
 

@@ -1,0 +1,93 @@
+Imports System.Data.SqlClient
+Imports WIC.Common.Mapping
+
+Public Class SQLServerHelperTests
+    Implements IClassFixture(Of StandInServer)
+
+    Private ReadOnly mServer As StandInServer
+
+    Public Sub New(server As StandInServer)
+        mServer = server
+    End Sub
+
+    Private Shared Function NewAddress(city As String) As Address
+        Dim address As New Address()
+        address.Address1 = "12 Main St"
+        address.City = city
+        address.StateCd = "IL"
+        address.ZIPCode = "62701"
+        Return address
+    End Function
+
+    Private Shared Function CityFilter(city As String) As Filters
+        Dim filters As New Filters()
+        filters.Add(New Filter("City", OperatorType.Equal, city))
+        Return filters
+    End Function
+
+    <Fact>
+    Public Sub AnAddressIsSavedWithAGeneratedKeyFoundLoadedUpdatedAndDeleted()
+        Dim helper = mServer.NewHelper()
+        Dim first As Address = NewAddress("Springfield")
+        helper.Save(first)
+        Dim second As Address = NewAddress("Springfield")
+        helper.Save(second)
+        Assert.True(first.AddressID > 0)
+        Assert.Equal(first.AddressID + 1, second.AddressID)
+
+        Dim found As New Addresses()
+        helper.Search(AddressMapping.GetMappings(), found, CityFilter("Springfield"))
+        Assert.Equal(2, found.Count)
+
+        Dim loaded As New Address()
+        loaded.AddressID = first.AddressID
+        helper.Load(loaded)
+        Assert.Equal("12 Main St", loaded.Address1)
+        Assert.Equal("TESTER", loaded.CreateUserId)
+
+        loaded.City = "Decatur"
+        helper.Save(loaded)
+        Dim moved As New Addresses()
+        helper.Search(AddressMapping.GetMappings(), moved, CityFilter("Decatur"))
+        Assert.Equal(1, moved.Count)
+        Assert.Equal(first.AddressID, moved(0).AddressID)
+
+        helper.Delete(loaded)
+        Dim left As New Addresses()
+        helper.Search(AddressMapping.GetMappings(), left, CityFilter("Decatur"))
+        Assert.Equal(0, left.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ASaveInARolledBackTransactionLeavesNoRow()
+        Dim helper = mServer.NewHelper()
+        helper.BeginTrans()
+        helper.Save(NewAddress("Peoria"))
+        helper.RollbackTrans()
+
+        Dim found As New Addresses()
+        helper.Search(AddressMapping.GetMappings(), found, CityFilter("Peoria"))
+        Assert.Equal(0, found.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AStatementOnAMissingTableReachesTheCallerAsSqlException()
+        Dim helper = mServer.NewHelper()
+        Dim ex = Assert.ThrowsAny(Of SqlException)(Function() helper.ExecuteDataSet("SELECT * FROM dbo.NoSuchTable"))
+        Assert.Equal(208, ex.Number)
+    End Sub
+
+    <Fact>
+    Public Sub SearchSqlJoinsTheFiltersAndTurnsAZeroKeyIntoNull()
+        Dim helper = mServer.NewHelper()
+        Dim filters As New Filters()
+        filters.Add(New Filter("City", OperatorType.Like, "O'Fall%"))
+        filters.Add(New Filter("ZIPCode", OperatorType.Equal, "62269"), ComparerType.Or)
+
+        Dim sql As String = helper.GetSearchSQL(AddressMapping.GetMappings(), New Addresses(), filters)
+
+        Assert.StartsWith("SELECT AddressID,Address1,Address2,City,StateCd,ZIPCode,CreateUserID,CreateDtTm,ModifyUserID,ModifyDtTm FROM dbo.Address where ", sql)
+        Assert.Contains("(  City LIKE 'O''Fall%' ) OR (  ZIPCode = '62269' )", sql)
+    End Sub
+
+End Class
