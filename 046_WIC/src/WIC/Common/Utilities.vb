@@ -4,7 +4,7 @@ Namespace WIC.Common
     ''' Shared helpers of the WIC programs: the application mode of the running program, the key
     ''' parts of the encrypted settings, the local (MIMETO) database, paths, and small conversions.
     ''' </summary>
-    Public Class Utilities
+    Partial Public Class Utilities
 
 #Region " Enums "
 
