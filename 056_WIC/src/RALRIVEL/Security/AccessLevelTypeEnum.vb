@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' Ordered so that a higher value grants more. altNone is 1, so the default value 0 matches no
     ''' member.
@@ -8,5 +8,6 @@ Namespace RALRIVEL.Security
         altView = 2
         altAdd = 3
         altFull = 4
+        ReadOnly_ = altView
     End Enum
 End Namespace

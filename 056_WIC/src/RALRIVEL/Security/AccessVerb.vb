@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' These have no explicit values, so Access is 0 and also the default. Reordering the members
     ''' changes their numbers.

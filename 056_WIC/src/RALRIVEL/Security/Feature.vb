@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 ''' <summary>
 ''' One application feature with its group, access level and audit details. Field mappings come from
 ''' FeatureMapping.
@@ -109,7 +109,7 @@ Public Class Feature
     Protected Overrides Sub InitObject()
         ' FieldMappings is set first because the next line passes it to FieldValues.Load. Swapping
         ' the two would load with whatever FieldMappings held before.
-        FieldMappings = RALRIVEL.Security.Mapping.FeatureMapping.GetMappings
+        FieldMappings = WIC.Security.Mapping.FeatureMapping.GetMappings
         FieldValues.Load(FieldMappings)
 
         ' A new Feature has id 0 and empty strings rather than Nothing, so its string properties

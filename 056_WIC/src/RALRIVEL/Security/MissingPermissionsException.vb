@@ -1,7 +1,7 @@
 Option Strict On
 Option Explicit On
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 
     ''' ---
     ''' <summary>

@@ -4,7 +4,7 @@ Option Strict On
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.Base
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 
     ''' --- 
     ''' <summary>

@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 
     ''' <summary>
     ''' A row from the PermissionList view: the permission's IDs plus the access level and feature

@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 
     ''' ---
     ''' <summary>

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 
     ''' <summary>
     ''' Given a script, walk thru the script and break

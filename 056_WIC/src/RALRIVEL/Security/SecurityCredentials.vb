@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 ''' <summary>
 ''' Stores user name and password as given. The parameterless constructor leaves both Nothing.
 ''' </summary>

@@ -1,6 +1,6 @@
 Imports System.Management
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 Public Class SecurityCredentialsFactory
 
     Public Const SecurityCredentialsAppSetting As String = "SecurityCredentials"
@@ -52,7 +52,7 @@ Public Class SecurityCredentialsFactory
 
     'Get the security credentials setting from the application settings
     Public Shared Function GetSecurityCredentialsSetting() As SecurityCredentialsTypeEnum
-        Dim settings As RALRIVEL.Common.SessionSettings = RALRIVEL.Common.SessionSettings.Load()
+        Dim settings As WIC.Common.SessionSettings = WIC.Common.SessionSettings.Load()
         ' Enum.Parse is case-sensitive. A setting that is empty or names no
         ' SecurityCredentialsTypeEnum member throws instead of falling back to a default.
         Return CType([Enum].Parse(GetType(SecurityCredentialsTypeEnum), settings.SecurityCredentials), SecurityCredentialsTypeEnum)

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 ''' <summary>
 ''' Adds no members. It only forwards each constructor to ApplicationException.
 ''' </summary>

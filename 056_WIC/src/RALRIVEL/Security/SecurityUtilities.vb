@@ -5,7 +5,7 @@ Imports System
 
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' Maps an action to the lowest access level that allows it, and turns an action into its name.
     ''' </summary>
@@ -16,17 +16,17 @@ Namespace RALRIVEL.Security
         ''' </summary>
         Public Shared Function GetMinimumAccessLevel(AccessVerb As AccessVerb) As AccessLevelTypeEnum
             Select Case AccessVerb
-                Case Ralrivel.Security.AccessVerb.Access
+                Case WIC.Security.AccessVerb.Access
                     Return AccessLevelTypeEnum.altView
-                Case Ralrivel.Security.AccessVerb.Add
+                Case WIC.Security.AccessVerb.Add
                     Return AccessLevelTypeEnum.altAdd
-                Case Ralrivel.Security.AccessVerb.Copy
+                Case WIC.Security.AccessVerb.Copy
                     Return AccessLevelTypeEnum.altView
-                Case Ralrivel.Security.AccessVerb.Delete
+                Case WIC.Security.AccessVerb.Delete
                     Return AccessLevelTypeEnum.altFull
-                Case Ralrivel.Security.AccessVerb.Edit
+                Case WIC.Security.AccessVerb.Edit
                     Return AccessLevelTypeEnum.altFull
-                Case Ralrivel.Security.AccessVerb.View
+                Case WIC.Security.AccessVerb.View
                     Return AccessLevelTypeEnum.altView
                 Case Else
                     Return AccessLevelTypeEnum.altView
@@ -37,7 +37,7 @@ Namespace RALRIVEL.Security
         ''' Returns the enum member name, e.g. "Delete". A value with no member gives Nothing.
         ''' </summary>
         Public Shared Function GetAccessVerbString(AccessVerb As AccessVerb) As String
-            Return [Enum].GetName(GetType(Ralrivel.Security.AccessVerb), AccessVerb)
+            Return [Enum].GetName(GetType(WIC.Security.AccessVerb), AccessVerb)
         End Function
     End Class
 End Namespace

@@ -1,7 +1,7 @@
 Option Strict On
 Option Explicit On
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' Builds staff members through IStaffMember. The constructors that take arguments are Friend,
     ''' so this is the way to fill them from outside.

@@ -4,7 +4,7 @@ Option Explicit On
 Imports System
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' A staff member is a user plus the roles and clinic location that decide what it may do.
     ''' </summary>

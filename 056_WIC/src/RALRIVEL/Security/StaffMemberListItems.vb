@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' A typed collection of staff members. The indexer casts, so an item of another type fails
     ''' when read.

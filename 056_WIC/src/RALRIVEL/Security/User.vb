@@ -7,7 +7,7 @@ Imports System.Security.Principal
 Imports System.Text.RegularExpressions
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' A user account that also serves as the IIdentity for authorization checks.
     ''' </summary>

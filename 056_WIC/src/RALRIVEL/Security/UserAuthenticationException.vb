@@ -4,7 +4,7 @@ Option Explicit On
 Imports System
 Imports System.Security
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' Raised for a failed sign-in and may carry the credentials that were tried.
     ''' </summary>

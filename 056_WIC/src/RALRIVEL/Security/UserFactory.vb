@@ -1,7 +1,7 @@
 Option Strict On
 Option Explicit On
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     Public NotInheritable Class UserFactory
         Public Shared Function Create() As IUser
             Return New User()

@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports System
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' Raised for an inactive user. The constructors only pass the message and inner exception
     ''' through.

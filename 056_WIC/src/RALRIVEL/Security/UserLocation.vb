@@ -2,10 +2,10 @@ Imports System
 Imports System.Data.SqlClient
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
-Imports RALRIVEL.Security.Mapping.UserLocationMapping
+Imports WIC.Security.Mapping.UserLocationMapping
 
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' Links a user to one clinic location and carries the agency id, the clinic id and the
     ''' checkout user.

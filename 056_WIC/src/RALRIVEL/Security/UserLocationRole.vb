@@ -2,10 +2,10 @@ Imports System
 Imports System.Data.SqlClient
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
-Imports RALRIVEL.Security.Mapping.UserLocationRoleMapping
+Imports WIC.Security.Mapping.UserLocationRoleMapping
 
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 
     ''' <summary>
     ''' Grants one role to a user at one location. It also records who created and last changed the

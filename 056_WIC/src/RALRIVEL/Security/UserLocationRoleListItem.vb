@@ -1,10 +1,10 @@
 Imports System
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
-Imports RALRIVEL.Security.Mapping.UserLocationRoleItemMapping
+Imports WIC.Security.Mapping.UserLocationRoleItemMapping
 
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
 
     ''' <summary>
     ''' A display row for a user's role at a clinic, holding names as well as ids.

@@ -1,7 +1,7 @@
 Imports System
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' A typed list of role rows. The indexer casts each item to UserLocationRoleListItem.
     ''' </summary>

@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
 
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' A typed collection of role grants. The indexer fails on an item of another type.
     ''' </summary>

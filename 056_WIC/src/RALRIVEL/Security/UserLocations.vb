@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
 
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' A typed collection of user locations. The indexer casts each item to UserLocation.
     ''' </summary>

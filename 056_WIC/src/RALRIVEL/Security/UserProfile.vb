@@ -1,10 +1,10 @@
 Imports System
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
-Imports RALRIVEL.Security.Mapping.UserProfileMapping
+Imports WIC.Security.Mapping.UserProfileMapping
 Imports System.Text
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     Public Class UserProfile
         Inherits BusinessObject
 

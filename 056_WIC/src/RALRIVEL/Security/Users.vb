@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
 
-Namespace RALRIVEL.Security
+Namespace WIC.Security
     ''' <summary>
     ''' A typed collection of users. The indexer casts each item to User, so storing another type
     ''' fails on read.

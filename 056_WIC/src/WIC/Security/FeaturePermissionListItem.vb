@@ -218,7 +218,7 @@ Namespace WIC.Security
         End Function
 
         'For property option (view only v. edit)
-        Public Function SortByGroupAndName(ByVal ViewOnlyFeatureCollection As Feature.Collection) As FeaturePermissionListItems
+        Public Function SortByGroupAndName(ByVal ViewOnlyFeatureCollection As FeaturePermissionListItems) As FeaturePermissionListItems
             ' Same grouping as above. It also sets AccessLevel to ReadOnly_, in place, on each
             ' item whose Feature appears in ViewOnlyFeatureCollection.
             Dim objItem, objViewOnlyItem As FeaturePermissionListItem

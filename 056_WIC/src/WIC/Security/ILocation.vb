@@ -7,5 +7,7 @@ Public Interface ILocation
     Property LocationId() As Integer
     Property AgencyId() As String
     Property ClinicId() As String
+    Property CheckoutUser() As String
+    Property LocationName() As String
 End Interface
 End Namespace

@@ -47,7 +47,7 @@ Namespace WIC.Security
                 mUserId = Value
             End Set
         End Property
-        Public Property LocationId() As Int32
+        Public Property LocationId() As Int32 Implements ILocation.LocationId
             Get
                 Return mLocationId
             End Get
@@ -55,7 +55,7 @@ Namespace WIC.Security
                 mLocationId = Value
             End Set
         End Property
-        Public Property AgencyId() As String
+        Public Property AgencyId() As String Implements ILocation.AgencyId
             Get
                 ' Trimmed on read and on write. The getter throws NullReferenceException while the
                 ' field is Nothing, and the setter throws on a Nothing value.
@@ -65,7 +65,7 @@ Namespace WIC.Security
                 mAgencyId = Value.Trim()
             End Set
         End Property
-        Public Property ClinicId() As String
+        Public Property ClinicId() As String Implements ILocation.ClinicId
             Get
                 ' Same trimming and Nothing rules as AgencyId.
                 Return mClinicId.Trim()

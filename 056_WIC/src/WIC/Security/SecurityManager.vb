@@ -896,7 +896,7 @@ Namespace WIC.Security
             Dim userLocationRoleListItems As New UserLocationRoleListItems
 
             Try
-                DBHelper.Search(UserProfileMapping.GetMappings(), userProfiles)
+                DBHelper.Search(Mapping.UserProfileMapping.GetMappings(), userProfiles)
                 Return userProfiles
             Catch ex As Exception
                 Throw ex

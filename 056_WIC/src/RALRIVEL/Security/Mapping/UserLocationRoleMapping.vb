@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
 Imports DRALENIA.BPDS.DataAccess.Base
 
-Namespace RALRIVEL.Security.Mapping
+Namespace WIC.Security.Mapping
 
     ''' <summary>
     ''' Maps a user's role at a location onto the USERLOCATIONROLE table.

@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
 Imports DRALENIA.BPDS.DataAccess.Base
 
-Namespace RALRIVEL.Security.Mapping
+Namespace WIC.Security.Mapping
 
     ''' <summary>
     ''' Maps a user onto the UserProfile table with fewer fields than UserProfileMapping.

@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
 Imports DRALENIA.BPDS.DataAccess.Base
 
-Namespace RALRIVEL.Security.Mapping
+Namespace WIC.Security.Mapping
 
     ''' <summary>
     ''' Maps the full user profile row onto USERPROFILE, including audit and password-policy
