@@ -1,6 +1,6 @@
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 	''' <summary>
 	''' Report row for consigned stock: one product's units on hand and consigned units at an
 	''' agency's service site, with the consignment date.

@@ -1,6 +1,6 @@
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
     ''' <summary>
     ''' List row for stock of one product, with serial number, tracking flag, quantity, status and
     ''' inventory location.

@@ -1,6 +1,6 @@
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
 	''' <summary>
 	''' Report row counting units consigned, issued and loaned, per product, agency, service site

@@ -1,7 +1,7 @@
 Imports DRALENIA.BPDS
 
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 	''' <summary>
 	''' Typed collection of consignment, issue and loan report rows.
 	''' </summary>

@@ -1,6 +1,6 @@
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 	''' <summary>
 	''' Report row for an order line awaiting receipt, with order number and date, packaging
 	''' quantity, and quantities ordered and received.

@@ -1,7 +1,7 @@
 Imports DRALENIA.BPDS
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 	''' <summary>
 	''' One consigned breast pump unit, with its product description parts, location, status,
 	''' disposition, serial number, status date and loan location.

@@ -1,6 +1,6 @@
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 	''' <summary>
 	''' Typed collection of consigned breast pump units.
 	''' </summary>

@@ -1,7 +1,7 @@
 Imports DRALENIA.BPDS
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 	''' <summary>
 	''' Customer record with name and type, linked ids and create and modify audit fields.
 	''' </summary>
@@ -107,7 +107,7 @@ Namespace RALRIVEL.Inventory
 			End Set
 		End Property
 
-		Public Property NonRalrivelWomanId() As Int32
+		Public Property NonWicWomanId() As Int32
 			Get
 				Return mNonRalrivelWomanId
 			End Get

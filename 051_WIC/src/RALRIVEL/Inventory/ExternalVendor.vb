@@ -1,7 +1,7 @@
 Imports DRALENIA.BPDS
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
     ''' <summary>
     ''' Vendor outside the program, with mailing address, telephone, contact name and create and
     ''' modify audit fields.

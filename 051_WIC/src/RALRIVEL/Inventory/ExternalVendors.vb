@@ -1,6 +1,6 @@
 Imports DraleNia.BPDS
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
     ''' <summary>
     ''' Typed collection of ExternalVendor objects.
     ''' </summary>

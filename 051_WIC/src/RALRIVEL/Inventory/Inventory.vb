@@ -1,7 +1,7 @@
 Imports DRALENIA.BPDS
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 	''' <summary>
 	''' Stock record for one product: whether its quantity is managed, count in stock, reorder
 	''' point, capacity, tracking flag, and its individual items.

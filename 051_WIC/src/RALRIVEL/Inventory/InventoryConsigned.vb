@@ -1,7 +1,7 @@
 Imports DRALENIA.BPDS
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
     ''' <summary>
     ''' Quantity of one inventory consigned to one inventory location, with create and modify audit
     ''' fields.

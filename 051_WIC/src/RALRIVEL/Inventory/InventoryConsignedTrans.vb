@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
     ''' <summary>
     ''' One consignment entry: a Quantity of the inventory record InventoryId at the inventory

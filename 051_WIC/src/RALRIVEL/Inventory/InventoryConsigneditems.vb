@@ -1,6 +1,6 @@
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
     ''' <summary>
     ''' Typed collection of InventoryConsigned records, with the same element type as
     ''' InventoriesConsigned.

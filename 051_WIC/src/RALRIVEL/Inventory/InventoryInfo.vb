@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
     ''' <summary>
     ''' Holds two lists together. InitObject loads no field mappings, so this object has no database

@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
     ''' <summary>
     ''' One issue of an inventory record to a customer. It holds the item, the e-signature id, the

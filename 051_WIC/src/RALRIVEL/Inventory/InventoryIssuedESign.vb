@@ -1,5 +1,5 @@
 Imports RALRIVEL.Inventory.Mapping
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
     ''' <summary>
     ''' A client e-signature: the signature text and the time it was signed, mapped through
     ''' InventoryIssuedEsignMapping. VB identifiers ignore case, so InventoryIssuedEsign and

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 Public Class InventoryIssuedESigns
     Inherits DRALENIA.BPDS.BusinessObjectCollection
 

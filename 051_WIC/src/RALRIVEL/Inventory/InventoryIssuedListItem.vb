@@ -3,7 +3,7 @@ Option Strict On
 
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
     ''' <summary>
     ''' A list row for an issued item. It combines issue, product, serial number, counselor,
@@ -259,7 +259,7 @@ Namespace RALRIVEL.Inventory
             'called by the BusinessList.Insert method
             'called by the ValidationScheme.Check
 
-            Dim oResources As New RALRIVEL.Common.ResourceManager
+            Dim oResources As New WIC.Common.ResourceManager
 
             If Me.Quantity = 0 Then
                 ' The last argument names the field the rule is reported against.

@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On
 
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
     Public Class InventoryIssuedListItems
         Inherits DRALENIA.BPDS.BusinessObjectCollection

@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
     ''' <summary>
     ''' One physical unit of an inventory record, with its serial number, status and status date,

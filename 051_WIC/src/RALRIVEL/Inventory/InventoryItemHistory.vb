@@ -1,7 +1,7 @@
 Imports System
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
 ''' <summary>
 ''' A history row for an inventory item, keyed by InventoryItemHistoryId and mapped through

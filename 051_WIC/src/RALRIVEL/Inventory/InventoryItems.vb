@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
     Public Class InventoryItems
         Inherits DRALENIA.BPDS.BusinessObjectCollection

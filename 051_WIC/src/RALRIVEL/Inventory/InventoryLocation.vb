@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
     ''' <summary>
     ''' A storage location for inventory, with a name and a LocationIsClinic flag. It is mapped

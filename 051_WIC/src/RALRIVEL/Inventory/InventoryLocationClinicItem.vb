@@ -3,7 +3,7 @@ Option Strict On
 
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
     ''' <summary>
     ''' Only a LocationId and a Description, with no audit fields. It is mapped through

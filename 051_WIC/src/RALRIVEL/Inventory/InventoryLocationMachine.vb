@@ -3,7 +3,7 @@ Option Strict On
 
 Imports RALRIVEL.Inventory.Mapping
 
-Namespace RALRIVEL.Inventory
+Namespace WIC.Inventory
 
     ''' <summary>
     ''' A named machine that belongs to one inventory location through InventoryLocationId. It is
