@@ -103,6 +103,20 @@ Public Class SystemManager
 
     End Function
 
+    ''' <summary>
+    ''' Loads the rows the SQL returns into a table of dsReferenceData (the Web* reference classes).
+    ''' </summary>
+    Friend Shared Sub LoadReferenceTable(ByVal table As DataTable, ByVal sql As String)
+        Dim systemManager As New SystemManager
+        Try
+            table.Load(systemManager.DBHelper.ExecuteDataSet(sql).Tables(0).CreateDataReader())
+        Finally
+            If Not systemManager.DBHelper.inTransaction AndAlso systemManager.DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                systemManager.DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Sub
+
     Private Function GetStoredProcedureDataSet(ByVal sprocName As String, ByVal parameters As SqlClient.SqlParameter()) As DataSet
         Dim retDS As New DataSet
         Try
@@ -1693,6 +1707,25 @@ Public Class SystemManager
 
     End Function
 
+
+    ''' <summary>
+    ''' Fills ds with every GRANTEE row. FLAG comes back empty and OriginalName holds the name as read.
+    ''' </summary>
+    Public Function GetGrantee(ByVal ds As dsGrantee) As dsGrantee
+        Try
+            Dim tempDS As DataSet = DBHelper.ExecuteDataSet("SELECT GranteeID, NAME, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM, '' AS FLAG, NAME AS OriginalName FROM dbo.GRANTEE")
+            If tempDS IsNot Nothing AndAlso tempDS.Tables.Count > 0 Then
+                ds.Grantee.Load(tempDS.Tables(0).CreateDataReader())
+            End If
+            Return ds
+        Catch ex As Exception
+            Throw ex
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Function
 
     Public Function GetAllGranteeClinics() As GranteeClinics
         Try

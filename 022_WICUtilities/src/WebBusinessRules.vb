@@ -14,6 +14,23 @@ Partial Public Class WebBusinessRules
 	End Function
 
 	''' <summary>
+	''' The VALUE of the STATEBUSINESSRULES row with this CATEGORYID, or "" when there is no such
+	''' row or its value is null. The table is read from the database once, on first use.
+	''' </summary>
+	Public Function GetBusinessRuleValue(ByVal CategoryID As String) As String
+		If dtBusinessRules Is Nothing Then
+			dtBusinessRules = New dsReferenceData.STATEBUSINESSRULESDataTable
+			SystemManager.LoadReferenceTable(dtBusinessRules, "SELECT CATEGORYID, VALUE, DESCRIPTION FROM STATEBUSINESSRULES")
+		End If
+
+		Dim drBusinessRule As dsReferenceData.STATEBUSINESSRULESRow = dtBusinessRules.FindByCATEGORYID(CategoryID)
+		If drBusinessRule Is Nothing OrElse drBusinessRule.IsVALUENull Then
+			Return ""
+		End If
+		Return drBusinessRule.VALUE
+	End Function
+
+	''' <summary>
 	''' Accepts Y or N in any case, with surrounding spaces ignored. An empty or other value
 	''' throws, and Nothing fails at Trim.
 	''' </summary>

@@ -35,5 +35,44 @@ Partial Public Class WebRiskFactorReferences
 
 	End Function
 
+	''' <summary>
+	''' The RISKFACTORREFERENCE row with exactly these five key values, or Nothing.
+	''' </summary>
+	Public Function GetRiskFactorRow(ByVal RiskFactorId As String, ByVal WicStatus As String, _
+	  ByVal AgeCatID As String, ByVal AmountBreastFeeding As String, ByVal AmountBreastFeeding2 As String) As dsReferenceData.RISKFACTORREFERENCERow
+
+		Return RiskFactorReferences.FindByRISKFACTORIDWICSTATUSAGECATEGORYIDAMOUNTBREASTFEEDINGAmountBreastfeeding2(RiskFactorId, WicStatus, AgeCatID, AmountBreastFeeding, AmountBreastFeeding2)
+
+	End Function
+
+	''' <summary>
+	''' The RISKFACTORREFERENCE rows that match every non-empty argument; an empty argument does
+	''' not filter.
+	''' </summary>
+	Public Function SearchRiskFactors(ByVal RiskFactorId As String, ByVal WicStatus As String, _
+	  ByVal AgeCatID As String, ByVal AmountBreastFeeding As String) As DataView
+
+		Dim conditions As New List(Of String)
+		If RiskFactorId <> "" Then conditions.Add("RISKFACTORID = '" & RiskFactorId.Replace("'", "''") & "'")
+		If WicStatus <> "" Then conditions.Add("WICSTATUS = '" & WicStatus.Replace("'", "''") & "'")
+		If AgeCatID <> "" Then conditions.Add("AGECATEGORYID = '" & AgeCatID.Replace("'", "''") & "'")
+		If AmountBreastFeeding <> "" Then conditions.Add("AMOUNTBREASTFEEDING = '" & AmountBreastFeeding.Replace("'", "''") & "'")
+
+		Return New DataView(RiskFactorReferences, String.Join(" AND ", conditions.ToArray()), "", DataViewRowState.CurrentRows)
+
+	End Function
+
+	''' <summary>
+	''' The RISKFACTORREFERENCE table, read from the database once, on first use.
+	''' </summary>
+	Private ReadOnly Property RiskFactorReferences() As dsReferenceData.RISKFACTORREFERENCEDataTable
+		Get
+			If dtRiskFactorReferences Is Nothing Then
+				dtRiskFactorReferences = New dsReferenceData.RISKFACTORREFERENCEDataTable
+				SystemManager.LoadReferenceTable(dtRiskFactorReferences, "SELECT * FROM RISKFACTORREFERENCE")
+			End If
+			Return dtRiskFactorReferences
+		End Get
+	End Property
 
 End Class

@@ -330,7 +330,7 @@ Namespace DataAccess
             End If
         End Sub
 
-        Public Sub New(ByVal mappingPropertyName As String, ByVal mappingColumnName As String, ByVal columnIsPrimaryKey As Boolean, ByVal objPropertyType As String, ByVal columnDataType As DataType, ByVal columnLength As Integer, ByVal MappingGenerator As ValueGenerator)
+        Public Sub New(ByVal mappingPropertyName As String, ByVal mappingColumnName As String, ByVal columnIsPrimaryKey As Boolean, ByVal objPropertyType As String, ByVal columnDataType As DataType, Optional ByVal columnLength As Integer = 0, Optional ByVal MappingGenerator As ValueGenerator = Nothing)
             Me.PropertyName = mappingPropertyName
             Me.ColumnName = mappingColumnName
             Me.IsPrimaryKey = columnIsPrimaryKey

@@ -5,7 +5,7 @@ Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Utilities.Mapping
 
 
-Namespace Global.RALRIVEL.Utilities
+Namespace Global.WIC.Utilities
 
     ''' <summary>
     ''' Marked serializable so instances can go through the runtime serializers. Any field added

@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Utilities.Mapping
 
-Namespace Global.RALRIVEL.Utilities
+Namespace Global.WIC.Utilities
     ''' <summary>
     ''' One respondent to a survey. It holds the agency and service site as string ids, the
     ''' language, and create and modify audit fields.

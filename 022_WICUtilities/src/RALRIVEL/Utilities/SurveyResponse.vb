@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Utilities.Mapping
-Namespace Global.RALRIVEL.Utilities
+Namespace Global.WIC.Utilities
     ''' <summary>
     ''' One answer. It carries the respondent, survey, question number and language, with an answer
     ''' code and memo text.

@@ -3,7 +3,7 @@ Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Utilities.Mapping
 
-Namespace Global.RALRIVEL.Utilities
+Namespace Global.WIC.Utilities
     ''' <summary>
     ''' One report row. It holds agency, clinic and question details, answer counts for yes, no,
     ''' unsure and missing, and percents derived from those counts.

@@ -2,7 +2,7 @@ Imports WIC.Utilities
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.Base
 
-Namespace Global.RALRIVEL.Utilities
+Namespace Global.WIC.Utilities
     Public Class SurveyResultsListItems
         Inherits BusinessObjectCollection
         ''' <summary>

@@ -36,9 +36,12 @@ Namespace WIC.Common
         ''' </summary>
         Public Enum NotificationProcessTypes
             BankExceptions = 1
+            BatchProcessing = BankExceptions
             BatchFile = 2
             EBTMAR = 3
             EBTReconciliation = 4
+            EBT_MAR = EBTMAR
+            EBT_RECONCILIATION = EBTReconciliation
         End Enum
 
         Public Enum ProrationRule
