@@ -10,5 +10,10 @@ Namespace WIC.Security
         Edit
         Delete
         Copy
+        None = Access
+        Amend = Edit
+        Change = Edit
+        Update = Edit
+        Remove = Delete
     End Enum
 End Namespace
