@@ -1,3 +1,4 @@
+Namespace Global.WIC.MailMerge
 Public Class MailMergeContent
     Private mDocumentName As String
     Private mSubject As String
@@ -44,3 +45,4 @@ Public Class MailMergeContent
         End Set
     End Property
 End Class
+End Namespace

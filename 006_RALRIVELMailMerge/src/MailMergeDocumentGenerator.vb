@@ -3,6 +3,7 @@ Imports System.ComponentModel
 Imports RALRIVEL.Common.Utilities
 Imports RALRIVEL.OpenXml
 
+Namespace Global.WIC.MailMerge
 ''' <summary>
 ''' Builds one letter per qualifying data row from the opened template. Each letter gets its own
 ''' converter, and up to five converters run at once against one shared Word instance.
@@ -382,7 +383,7 @@ Public Class MailMergeDocumentGenerator
             For Each worker As WordprocessingDocumentConverter In WorkerProcesses
                 ' Word is started only when there is at least one converter, and all
                 ' converters share that one instance.
-                If wordApp Is Nothing Then wordApp = RALRIVEL.Common.OfficeAutomation.CreateWord(False, False)
+                If wordApp Is Nothing Then wordApp = WIC.Common.OfficeAutomation.CreateWord(False, False)
                 ' RunId must equal the converter's index in WorkerProcesses. The polling loop
                 ' looks converters up by RunId.
                 worker.RunId = iBegin
@@ -465,7 +466,7 @@ Public Class MailMergeDocumentGenerator
             ' Always reaches 100 and closes the shared Word instance, whether the run
             ' succeeded, failed or exited early.
             Me.ReportProgress(100)
-            RALRIVEL.Common.OfficeAutomation.CloseWord(wordApp)
+            WIC.Common.OfficeAutomation.CloseWord(wordApp)
             If Not mailMergeTable Is Nothing Then
                 mailMergeTable.Dispose()
                 mailMergeTable = Nothing
@@ -649,3 +650,4 @@ Public Class MailMergeDocumentGenerator
 #End Region
 
 End Class
+End Namespace

@@ -9,6 +9,7 @@ Imports System.Windows.Forms
 Imports System.Configuration
 Imports Ralrivel.Common
 
+Namespace Global.WIC.MailMerge
 Public Class MailMergeEngine
 
     Private mPrinterName As String
@@ -38,7 +39,7 @@ Public Class MailMergeEngine
     Private Const InvalidOutputDirectory As String = "Invalid output directory."
     Private Const FieldSeparator As Char = ","c
     Public Event ExceptionOccured(ByVal sender As Object, ByVal ex As Exception)
-    Private mWorker As ComponentModel.BackgroundWorker = Nothing
+    Private mWorker As System.ComponentModel.BackgroundWorker = Nothing
 
 
     Public Property PrinterName() As String
@@ -516,8 +517,9 @@ Public Class MailMergeEngine
     Public Sub New()
     End Sub
 
-    Public Sub New(ByVal worker As ComponentModel.BackgroundWorker)
+    Public Sub New(ByVal worker As System.ComponentModel.BackgroundWorker)
         mWorker = worker
     End Sub
 
 End Class
+End Namespace

@@ -2,6 +2,7 @@ Option Strict On
 Option Explicit On
 
 
+Namespace Global.WIC.MailMerge
 Public Class MailMergeFieldMapping
     Private mPropertyName As String
     Private mMailMergeField As String
@@ -49,3 +50,4 @@ Public Class MailMergeFieldMappings
         End Set
     End Property
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.WIC.MailMerge
 ''' <summary>
 ''' Pairs a display name with a file path.
 ''' </summary>
@@ -46,3 +47,4 @@ Public Class MailMergeFile
     End Property
 
 End Class
+End Namespace

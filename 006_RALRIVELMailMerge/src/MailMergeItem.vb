@@ -5,6 +5,7 @@ Imports RALRIVEL.Common
 Imports System.Text
 Imports System.Xml
 
+Namespace Global.WIC.MailMerge
 ''' <summary>
 ''' One letter in a merge job: sender, recipient, content, delivery medium and attached files. It
 ''' can be turned into an e-mail or fax and written out as XML.
@@ -372,3 +373,4 @@ Public Class MailMergeItem
   End Function
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.WIC.MailMerge
 ''' <summary>
 ''' Ordered list of merge items. It adds no members to List(Of MailMergeItem).
 ''' </summary>
@@ -5,3 +6,4 @@ Public Class MailMergeItems
   Inherits List(Of MailMergeItem)
 
 End Class
+End Namespace

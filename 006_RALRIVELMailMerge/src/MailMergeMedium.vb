@@ -1,5 +1,6 @@
 Imports Microsoft.Office.Interop
 
+Namespace Global.WIC.MailMerge
 ''' <summary>
 ''' Delivery settings for a letter: receipt mode, printer and tray, fax and e-mail endpoints,
 ''' sending address and output path.
@@ -16,6 +17,11 @@ Public Class MailMergeMedium
     Fax = 2
     Mail = 3
     Printer = 4
+    ' Names used by the vendor letter forms: Unknown is None and Print is Printer; Pickup has
+    ' no declared counterpart and gets a value of its own.
+    Unknown = None
+    Print = Printer
+    Pickup = 5
 
   End Enum
 
@@ -141,3 +147,4 @@ Public Class MailMergeMedium
   End Property
 
 End Class
+End Namespace

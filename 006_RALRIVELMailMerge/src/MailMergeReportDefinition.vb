@@ -1,5 +1,6 @@
 Imports DRALENIA.BPDS
 
+Namespace Global.WIC.MailMerge
 ''' <summary>
 ''' Pairs a business-object data source with the field mappings used to merge it. DataSource stays
 ''' Nothing until it is set.
@@ -35,3 +36,4 @@ Public Class MailMergeReportDefinition
   End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.WIC.MailMerge
 ''' <summary>
 ''' Sender or recipient of a letter: name parts, postal address, fax number and e-mail address.
 ''' </summary>
@@ -12,6 +13,13 @@ Public Class MailMergeTarget
     City
     ST
     ZipCode
+    ' Names used by the vendor letter forms for the primary address.
+    PrimaryName = DisplayName
+    PrimaryLine1 = AddressLine1
+    PrimaryLine2 = AddressLine2
+    PrimaryCity = City
+    PrimaryState = ST
+    PrimaryZipCode = ZipCode
 
   End Enum
 
@@ -221,3 +229,4 @@ Public Class MailMergeTarget
   End Property
 
 End Class
+End Namespace

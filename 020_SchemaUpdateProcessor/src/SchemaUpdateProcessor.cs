@@ -1,5 +1,5 @@
 using System;
-using RALRIVEL.Common;
+using WIC.Common;
 using System.IO;
 using DRALENIA.BPDS.DataAccess.SQLServer;
 using DRALENIA.BPDS.Security;

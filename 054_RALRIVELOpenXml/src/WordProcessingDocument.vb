@@ -9,6 +9,7 @@ Imports DocumentFormat.OpenXml.Drawing.Pictures
 Imports OpenXmlPowerTools.Markup
 
 
+Namespace Global.WIC.OpenXml
 ''' <summary>
 ''' A MemoryStream that is itself the storage of the package. The Open XML package reads and
 ''' writes this stream, so its bytes are the .docx file. mNullMergeContainers gathers paragraphs
@@ -847,3 +848,4 @@ Public Class WordProcessingDocument
 #End Region
 
 End Class
+End Namespace

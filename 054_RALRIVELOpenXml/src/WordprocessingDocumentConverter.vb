@@ -3,6 +3,7 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Threading
 
+Namespace Global.WIC.OpenXml
 Public Class WordprocessingDocumentConverter
     Inherits BackgroundWorker
     Private Class Constants
@@ -31,6 +32,10 @@ Public Class WordprocessingDocumentConverter
         DOCXToPrinter
         DOCXToPDF
         DOCXToTIF
+        ' Names used by MailMergeDocumentGenerator for the three receipt modes.
+        Email = DOCXToPDF
+        Fax = DOCXToTIF
+        Print = DOCXToPrinter
     End Enum
 #End Region
 
@@ -507,3 +512,4 @@ Public Class WordprocessingDocumentConverter
     End Sub
 #End Region
 End Class
+End Namespace

@@ -5,11 +5,12 @@ Imports System.Reflection
 Imports ExOffice = Microsoft.Office.Interop.Word
 Imports RALRIVEL.Common
 
+Namespace Global.WIC.OpenXml
 ''' <summary>
 ''' Summary description for WordprocessingDocumentGenerator
 ''' </summary>
 Public Class WordprocessingDocumentGenerator
-    Inherits RALRIVEL.Common.BackgroundWorker
+    Inherits WIC.Common.BackgroundWorker
 
     Private Class Constants
         ''' <summary>
@@ -307,7 +308,7 @@ Public Class WordprocessingDocumentGenerator
 
             ' Clears the copied document content from the clipboard, including when no copy
             ' was made.
-            System.Windows.Clipboard.Clear()
+            System.Windows.Forms.Clipboard.Clear()
         Catch ex As Exception
             ' Word is closed only while still hidden, so an instance already shown to the user
             ' is left running.
@@ -386,3 +387,4 @@ Public Class WordprocessingDocumentGenerator
     End Function
 
 End Class
+End Namespace

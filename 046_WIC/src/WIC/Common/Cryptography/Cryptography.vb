@@ -40,6 +40,7 @@ Namespace WIC.Common.Cryptography
             MD5Cng = 0
             SHA1Managed = 1
             SHA256Managed = 2
+            SHA256 = SHA256Managed
             SHA384Managed = 3
             SHA512Managed = 4
         End Enum
