@@ -330,7 +330,7 @@ Public Class LocalReferenceData
                 ' The element type is the return type of the first property that reflection
                 ' reports for the collection's type. That type must derive from BusinessObject
                 ' and have a parameterless constructor.
-                Dim PO As BusinessObject = CType(Activator.CreateInstance(col.GetType.GetDefaultMembers(0).ReflectedType.GetProperties(0).GetGetMethod.ReturnType), BusinessObject)
+                Dim PO As BusinessObject = CType(Activator.CreateInstance(col.GetType.GetDefaultMembers(0).ReflectedType.GetProperties()(0).GetGetMethod.ReturnType), BusinessObject)
                 Load(myDataRowView, mappings, PO)
                 col.Add(PO)
                 PO = Nothing

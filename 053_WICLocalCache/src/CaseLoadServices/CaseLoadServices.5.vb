@@ -10,10 +10,6 @@ Imports System.Xml.Serialization
 
 Namespace CaseLoadServices
     
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5420"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Web.Services.WebServiceBindingAttribute(Name:="CaseLoadServicesSoap", [Namespace]:="http://tempuri.org/Wic.Services/CaseLoadServices")>  _
     Partial Public Class CaseLoadServices
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         

@@ -11,10 +11,6 @@ Imports WIC.LocalCache.CompressionSoapExtension
 
 Namespace CaseLoadServices
     
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5420"),  _
-     System.Web.Services.WebServiceBindingAttribute(Name:="CaseLoadServicesSoap", [Namespace]:="http://tempuri.org/Wic.Services/CaseLoadServices"),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     DebuggerStepThroughAttribute()>  _
     Partial Public Class CaseLoadServices
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         

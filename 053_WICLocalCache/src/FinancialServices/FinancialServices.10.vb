@@ -15,7 +15,7 @@ Namespace FinancialServices
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/FinancialServices/GetFIReconciliationExcReportDataForU"& _ 
             "I", RequestNamespace:="http://tempuri.org/Wic.Services/FinancialServices", ResponseNamespace:="http://tempuri.org/Wic.Services/FinancialServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.Webservices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetFIReconciliationExcReportDataForUI(ByVal BenefitNumber As String, ByVal ExceptionReason As String, ByVal PaidDateBeg As String, ByVal PaidDateEnd As String, ByVal QuarantineDateBeg As String, ByVal QuarantineDateEnd As String, ByVal Status As String) As String
             ' The name string must equal this method's own name, because the base class uses it to
             ' find the SOAP action, the namespaces and the compression extension declared on this
@@ -91,7 +91,7 @@ Namespace FinancialServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/FinancialServices/GetFIReconciliationSumReportData", RequestNamespace:="http://tempuri.org/Wic.Services/FinancialServices", ResponseNamespace:="http://tempuri.org/Wic.Services/FinancialServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.Webservices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetFIReconciliationSumReportData(ByVal invokedFrom As InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal reportHeading As String) As String
             ' XmlSerializer writes the enum value as its member name, so the member names here
             ' must match the ones the service expects.
@@ -139,7 +139,7 @@ Namespace FinancialServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/FinancialServices/GetFundManagementSummaryReportData", RequestNamespace:="http://tempuri.org/Wic.Services/FinancialServices", ResponseNamespace:="http://tempuri.org/Wic.Services/FinancialServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.Webservices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetFundManagementSummaryReportData(ByVal invokedFrom As InvokedFromTypeEnum, ByVal selectedFederalFiscalYear As String, ByVal selectedNaturalAccount As Integer, ByVal naturalAccountName As String, ByVal reportHeading As String) As String
             ' The Integer is a value type and is always sent. There is no way to omit it, and 0 is
             ' sent as 0.
@@ -184,7 +184,7 @@ Namespace FinancialServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/FinancialServices/GetAllRebateSuppliers", RequestNamespace:="http://tempuri.org/Wic.Services/FinancialServices", ResponseNamespace:="http://tempuri.org/Wic.Services/FinancialServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.Webservices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetAllRebateSuppliers() As String
             ' An empty array is still required here because Invoke always takes one. The operation
             ' itself has no parameters.
@@ -229,7 +229,7 @@ Namespace FinancialServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/FinancialServices/GetSupplierRebateReportData", RequestNamespace:="http://tempuri.org/Wic.Services/FinancialServices", ResponseNamespace:="http://tempuri.org/Wic.Services/FinancialServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.Webservices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetSupplierRebateReportData(ByVal invokedFrom As InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal selectedSupplierId As Integer, ByVal reportHeading As String, ByVal includeChecks As Boolean, ByVal includeEbt As Boolean) As String
             ' The two Booleans are sent as XML true/false values in the positions shown.
             Dim results() As Object = Me.Invoke("GetSupplierRebateReportData", New Object() {invokedFrom, selectedYearMonth, selectedSupplierId, reportHeading, includeChecks, includeEbt})
@@ -273,7 +273,7 @@ Namespace FinancialServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/FinancialServices/GetAverageCostPerFITypeReportData", RequestNamespace:="http://tempuri.org/Wic.Services/FinancialServices", ResponseNamespace:="http://tempuri.org/Wic.Services/FinancialServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.Webservices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetAverageCostPerFITypeReportData(ByVal invokedFrom As InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal reportBy As StateOfficeReportEnum, ByVal agencyId As String, ByVal clinicId As String, ByVal reportHeading As String) As String
             ' reportBy is serialized by enum member name. agencyId and clinicId are passed through
             ' as given, with no check here.
@@ -317,7 +317,7 @@ Namespace FinancialServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/FinancialServices/GetFIRejectedForPaymentReportData", RequestNamespace:="http://tempuri.org/Wic.Services/FinancialServices", ResponseNamespace:="http://tempuri.org/Wic.Services/FinancialServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.Webservices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetFIRejectedForPaymentReportData(ByVal invokedFrom As InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal reportHeading As String) As String
             ' This operation takes the same three values as the reconciliation summary, in the
             ' same order.
@@ -361,7 +361,7 @@ Namespace FinancialServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/FinancialServices/GetFIRedemptionSummaryReportData", RequestNamespace:="http://tempuri.org/Wic.Services/FinancialServices", ResponseNamespace:="http://tempuri.org/Wic.Services/FinancialServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.Webservices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetFIRedemptionSummaryReportData(ByVal invokedFrom As InvokedFromTypeEnum, ByVal selectedMonthYear As String, ByVal reportHeading As String) As String
             ' This parameter is named selectedMonthYear while the other operations use
             ' selectedYearMonth. Because the name is sent as an element name, it has to stay as it

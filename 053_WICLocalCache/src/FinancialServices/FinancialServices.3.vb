@@ -7,10 +7,6 @@ Imports System.Xml.Serialization
 
 Namespace FinancialServices
     
-    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5420"),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Web.Services.WebServiceBindingAttribute(Name:="FinancialServicesSoap", [Namespace]:="http://tempuri.org/Wic.Services/FinancialServices")>  _
     Partial Public Class FinancialServices
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         

@@ -36,7 +36,7 @@ Namespace ParticipantServices
         ''' that should pass through it carries its own copy.
         ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetCertificationRiskFactors", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetCertificationRiskFactors(ByVal certificationId As Integer) As String
             ' Invoke looks up this method's SOAP metadata by the name string, so the string must
             ' equal the method name. The array must list the arguments in the declared parameter
@@ -92,7 +92,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetCertification", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetCertification(ByVal certificationId As Integer) As String
             Dim results() As Object = Me.Invoke("GetCertification", New Object() {certificationId})
             Return CType(results(0),String)
@@ -130,7 +130,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetCertificationMinFDTU", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetCertificationMinFDTU(ByVal certificationId As Integer) As Date
             Dim results() As Object = Me.Invoke("GetCertificationMinFDTU", New Object() {certificationId})
             ' Date is a value type, so unlike the String operations this never returns Nothing.
@@ -168,7 +168,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetCertEffectiveDateForPsuedoCert", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetCertEffectiveDateForPsuedoCert(ByVal statewicid As String, ByVal certStartDate As Date) As Date
             ' The element names here are statewicid and certStartDate, while
             ' GetCertificationByStartDate sends StateWICId. XML names are case-sensitive, so
@@ -208,7 +208,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetCertificationByStartDate", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetCertificationByStartDate(ByVal StateWICId As String, ByVal StartDate As Date) As String
             ' StateWICId and StartDate are the exact element names for this operation; see the
             ' casing note on GetCertEffectiveDateForPsuedoCert.
@@ -244,7 +244,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetMemberAlerts", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetMemberAlerts(ByVal stateWicId As String, ByVal householdId As String) As String
             ' stateWicId and householdId are both strings, so swapping them in the array still
             ' compiles and still sends a request.
@@ -280,7 +280,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetMember", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetMember(ByVal stateWicId As String) As String
             Dim results() As Object = Me.Invoke("GetMember", New Object() {stateWicId})
             Return CType(results(0),String)
@@ -314,7 +314,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetRiskFactorReferences", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetRiskFactorReferences(ByVal wicStatusCode As String, ByVal riskFactorId As String, ByVal partialDescription As String, ByVal DateOfBirth As Date) As String
             ' Three adjacent string arguments precede the date. A reordering among them compiles
             ' and runs but queries on the wrong fields, so this array and the ones in the Begin
@@ -351,7 +351,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/CertifyFromVoc", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function CertifyFromVoc(ByVal stateWicId As String, ByVal wicStatusCode As String, ByVal certificationEndDate As Date, ByVal bfAmount As String, ByVal newPregnancy As Boolean, ByVal expectedDeliveryDate As Date, ByVal lmpStartDate As Date, ByVal actualDeliveryDate As Date, ByVal priority As Integer, ByVal OnWICPregnancy As Boolean) As String
             ' All ten values are positional. The list holds four Dates and two Booleans, so
             ' swapping two of the same type compiles and still reaches the server. Date parameters
@@ -393,7 +393,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetHealthNotes", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetHealthNotes(ByVal stateWicId As String, ByVal noteTypes As String) As String
             ' noteTypes is passed through as one string. Any list format inside it is defined by
             ' the server, not by this proxy.

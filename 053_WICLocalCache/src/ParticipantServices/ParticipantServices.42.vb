@@ -76,7 +76,7 @@ Namespace ParticipantServices
         ''' variants, because they find this same method by its name.
         ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/SaveHouseholdChange", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.ParticipantServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Overloads Function SaveHouseholdChange(ByVal stateWicId As String, ByVal household As String, ByVal reasonCode As String) As String
             Dim results() As Object = Me.Invoke("SaveHouseholdChange", New Object() {stateWicId, household, reasonCode})
             ' A SOAP fault makes Invoke throw a SoapException, so this line is reached only after
@@ -120,7 +120,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/SaveChild", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.ParticipantServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Overloads Function SaveChild(ByVal childXml As String) As String
             ' childXml is sent as the escaped text content of one element, not as nested XML. The
             ' proxy never parses or checks its structure; only the service reads it.
@@ -156,7 +156,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/SaveSignatureListItems", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.ParticipantServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Overloads Function SaveSignatureListItems(ByVal signatureListItemsXml As String) As String
             Dim results() As Object = Me.Invoke("SaveSignatureListItems", New Object() {signatureListItemsXml})
             Return CType(results(0),String)
@@ -190,7 +190,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetPostpartumInfants", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.ParticipantServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Overloads Function GetPostpartumInfants(ByVal postpartumId As Integer, ByVal momsStateWICID As String, ByVal kidsStateWICID As String) As String
             ' postpartumId is an Integer value type, so it is always sent, as zero when the caller
             ' passes nothing meaningful. Only the two ID strings can be sent as Nothing.
@@ -226,7 +226,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetMaximumPriorityCode", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.ParticipantServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Overloads Function GetMaximumPriorityCode(ByVal wicStatusCode As String) As String
             Dim results() As Object = Me.Invoke("GetMaximumPriorityCode", New Object() {wicStatusCode})
             Return CType(results(0),String)
@@ -260,7 +260,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetCertificationNoticeItems", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.ParticipantServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Overloads Function GetCertificationNoticeItems(ByVal stateWicId As String) As String
             Dim results() As Object = Me.Invoke("GetCertificationNoticeItems", New Object() {stateWicId})
             Return CType(results(0),String)
@@ -294,7 +294,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetIneligibilityNotices", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.ParticipantServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Overloads Function GetIneligibilityNotices(ByVal stateWicId As String) As String
             Dim results() As Object = Me.Invoke("GetIneligibilityNotices", New Object() {stateWicId})
             Return CType(results(0),String)
@@ -328,7 +328,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/DeletePostpartumInfant", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.ParticipantServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Overloads Sub DeletePostpartumInfant(ByVal postPartumInfantXML As String)
             ' Invoke still waits for the response even though nothing is returned, so a SOAP fault
             ' or transport failure is thrown here to the caller.
@@ -366,7 +366,7 @@ Namespace ParticipantServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/SavePostPartumInfant", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.ParticipantServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Overloads Sub SavePostPartumInfant(ByVal postPartumInfantXML As String, ByVal postpartumInfantBfStopReasonsXML As String)
             ' Both XML strings travel as sibling parameter elements in this order. Swapping the
             ' arguments sends each document under the other's element name.
@@ -406,7 +406,7 @@ Namespace ParticipantServices
         ''' fromDate and toDate are part of the wire contract as spelled.
         ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetIneligibleMembers", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.ParticipantServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Overloads Function GetIneligibleMembers(ByVal agencyId As String, ByVal clinicIds As String, ByVal fromDate As Date, ByVal toDate As Date) As String
             ' The Date arguments are serialized as xs:dateTime and can never be omitted, since
             ' Date has no null. A Local value carries the machine's UTC offset, a Utc value ends

@@ -9,6 +9,19 @@ Namespace SystemServices
 Partial Public Class SystemService
     Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
 
+    Public Event AddGranteeClinicsCompleted As AddGranteeClinicsCompletedEventHandler
+    Public Event ClearExceptionLogsCompleted As ClearExceptionLogsCompletedEventHandler
+    Public Event DeleteGranteeClinicsCompleted As DeleteGranteeClinicsCompletedEventHandler
+    Public Event GetAllGranteeClinicsCompleted As GetAllGranteeClinicsCompletedEventHandler
+    Public Event GetCurrentSurveyIdCompleted As GetCurrentSurveyIdCompletedEventHandler
+    Public Event GetExceptionLogsCompleted As GetExceptionLogsCompletedEventHandler
+    Public Event GetGranteeCompleted As GetGranteeCompletedEventHandler
+    Public Event GetSurveyQuestionsCompleted As GetSurveyQuestionsCompletedEventHandler
+    Public Event SaveExceptionLogCompleted As SaveExceptionLogCompletedEventHandler
+    Public Event SaveGranteeCompleted As SaveGranteeCompletedEventHandler
+    Public Event SaveSurveyRespondentCompleted As SaveSurveyRespondentCompletedEventHandler
+    Public Event SaveSurveyResponseCompleted As SaveSurveyResponseCompletedEventHandler
+
     Public Overloads Sub GetSurveyQuestionsAsync(ByVal SurveyId As Integer, ByVal languageCode As String)
         ' This overload passes Nothing as userState. The userState comes back unchanged in the
         ' completed event args, so a handler can only match overlapping calls to their requests

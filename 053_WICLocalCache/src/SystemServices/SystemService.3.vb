@@ -11,6 +11,15 @@ Namespace SystemServices
     
     Partial Public Class SystemService
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+
+        Public Event DeleteAgencyCompleted As DeleteAgencyCompletedEventHandler
+        Public Event DeleteCountyCompleted As DeleteCountyCompletedEventHandler
+        Public Event DeleteReferenceDictionaryItemCompleted As DeleteReferenceDictionaryItemCompletedEventHandler
+        Public Event GetAgencyCompleted As GetAgencyCompletedEventHandler
+        Public Event GetCountyInfoCompleted As GetCountyInfoCompletedEventHandler
+        Public Event SaveCountyCompleted As SaveCountyCompletedEventHandler
+        Public Event SaveLegalMunicipalityCompleted As SaveLegalMunicipalityCompletedEventHandler
+        Public Event SaveLocalMunicipalityCompleted As SaveLocalMunicipalityCompletedEventHandler
         
         ''' <summary>
         ''' Raises the singular SaveReferenceDictionaryItemCompleted event, not the plural

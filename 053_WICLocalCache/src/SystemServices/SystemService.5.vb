@@ -3,6 +3,18 @@ Namespace SystemServices
     Partial Public Class SystemService
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
 
+        Public Event AreClinicsOnlineCompleted As AreClinicsOnlineCompletedEventHandler
+        Public Event DeleteHighRiskVolumeScoreCompleted As DeleteHighRiskVolumeScoreCompletedEventHandler
+        Public Event GetAllHighRiskVolumeScoresCompleted As GetAllHighRiskVolumeScoresCompletedEventHandler
+        Public Event GetQuestionaireCommentsCompleted As GetQuestionaireCommentsCompletedEventHandler
+        Public Event GetQuestionaireSummaryCompleted As GetQuestionaireSummaryCompletedEventHandler
+        Public Event GetServiceSitesForUserCompleted As GetServiceSitesForUserCompletedEventHandler
+        Public Event GetStateProfileCompleted As GetStateProfileCompletedEventHandler
+        Public Event IsClinicsUsedByAnotherUserCompleted As IsClinicsUsedByAnotherUserCompletedEventHandler
+        Public Event RecordStaffActivityCompleted As RecordStaffActivityCompletedEventHandler
+        Public Event SaveHighRiskVolumeScoreCompleted As SaveHighRiskVolumeScoreCompletedEventHandler
+        Public Event SaveSurveyQuestionaireCompleted As SaveSurveyQuestionaireCompletedEventHandler
+
         ''' <summary>
         ''' Starts the call and returns at once. The completion is posted through the
         ''' synchronization context captured when the call starts. For a call started on the

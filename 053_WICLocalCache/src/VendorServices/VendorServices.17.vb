@@ -22,7 +22,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/Search", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         CompressionSoapExtensionAttributeAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function Search(ByVal pCorporateParentIds As String, ByVal pOwnerFirstName As String, ByVal pOwnerLastName As String, ByVal pOwnerMiddleInitial As String, ByVal pStatusCodes As String, ByVal pZipCode As String, ByVal pCityCode As String, ByVal pCountyCode As String, ByVal pTradeName As String, ByVal pPeerGroupCodes As String, ByVal pFoodStampNumbers As String, ByVal pStampNumbers As String, ByVal pVendorIds As String, ByVal pOwnerTelephone As String, ByVal pOwnerSSN As String, ByVal pStoreTypeIds As String, ByVal pAreaIds As String, ByVal pOrderByColumns As String, ByVal pReturnVendorColumns As Object, ByVal pReturnVendorListItemColumns As Object, ByVal pReturnCorporateParentColumns As Object) As String
             ' Invoke finds the operation by the name string, and that name must match this method,
             ' whose SOAP attribute supplies the action and namespaces. The array must follow this
@@ -87,7 +87,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetAllVendorsWithZones", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         CompressionSoapExtensionAttributeAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetAllVendorsWithZones(ByVal corporateParentId As Integer, ByVal excludingZoneId As Integer) As String
             ' Both ids are sent as integers in the order the service expects: the corporate parent
             ' first, then the zone to exclude.
@@ -132,7 +132,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetSelectedVendorWithZone", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         CompressionSoapExtensionAttributeAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetSelectedVendorWithZone(ByVal zoneId As Integer) As String
             ' The zone id is passed through unchanged. Any range or existence rule for it is left
             ' to the service.
@@ -173,7 +173,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveVendorZones", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         CompressionSoapExtensionAttributeAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveVendorZones(ByVal ds As System.Data.DataSet) As String
             ' The DataSet travels as its schema plus a diffgram, so each row's state (added,
             ' modified, deleted) goes with it. If AcceptChanges is called before saving, every row
@@ -218,7 +218,7 @@ Namespace VendorServices
         End Sub
         
         '''<remarks/>
-        <CompressionSoapExtensionAttributeAttribute(),  _
+        <CompressionSoapExtensionAttribute(),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetZones", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function GetZones(ByVal corporateParentId As Integer) As System.Data.DataSet
             ' The response is deserialized into a new DataSet on every call. Changes to an earlier
@@ -262,7 +262,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/DeleteZone", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         CompressionSoapExtensionAttributeAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Sub DeleteZone(ByVal zoneId As Integer)
             ' DeleteZone returns no value, so the result array is ignored. Success means only that
             ' no fault came back.
@@ -305,7 +305,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/CheckMailMergeFields", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         CompressionSoapExtensionAttributeAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function CheckMailMergeFields(ByVal pUserId As String, ByVal pAliases As String, ByVal pImageHashes As String, ByVal pCanUseOwnSignature As Object, ByVal pCanUseOtherSignatures As Object, ByVal pCanUseImagesAndLogos As Object) As String
             ' The three Object parameters are sent with whatever runtime type the caller passes.
             ' The XML serializer must be able to write that type, or the call fails before
@@ -350,7 +350,7 @@ Namespace VendorServices
         End Sub
         
         '''<remarks/>
-        <CompressionSoapExtensionAttributeAttribute(),  _
+        <CompressionSoapExtensionAttribute(),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetPriceListDates", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function GetPriceListDates(ByVal vendorId As String) As System.Data.DataSet
             ' The vendor id is a String for this operation, while the zone operations take Integer
@@ -396,7 +396,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetPreviousVendorPriceLists", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         CompressionSoapExtensionAttributeAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetPreviousVendorPriceLists(ByVal vendorId As String, ByVal pricelistdate As Date) As String
             ' The date is sent as an XML dateTime, and its Kind affects the text written. A local
             ' value carries the machine's offset, while an unspecified value carries none, so the

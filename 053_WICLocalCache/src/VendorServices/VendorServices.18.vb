@@ -64,7 +64,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SubmitEmailJob", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SubmitEmailJob(ByVal pSMTPServer As String, ByVal pSMTPPort As String, ByVal pMailMessageXml As String) As String
             ' This blocks the calling thread until the response arrives or the proxy's Timeout
             ' elapses. A SOAP fault from the service surfaces here as a SoapException.
@@ -113,7 +113,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetRetailItems", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetRetailItems() As System.Data.DataTable
             ' New Object(-1) {} is a zero-length array because VB takes the upper bound, and -1
             ' gives no elements. A parameterless operation still needs an array here.
@@ -158,7 +158,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveRetailItems", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveRetailItems(ByVal ChangedRecords As System.Data.DataTable) As System.Data.DataTable
             ' The table is written into the request as XML together with its schema. A DataTable
             ' without a TableName cannot be written that way, and the call fails before anything
@@ -202,7 +202,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetOwner", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetOwner(ByVal OwnerID As Integer) As String
             ' OwnerID is sent as an integer with no range check on this side. Zero and negative
             ' values go to the service as they are.
@@ -247,7 +247,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetOwners", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetOwners() As String
             ' The owner list arrives as one string rather than a table. Turning it into records is
             ' the caller's job.
@@ -290,7 +290,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveOwner", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveOwner(ByVal OwnerXML As String) As String
             ' OwnerXML is sent as a plain string. Its markup is escaped inside the SOAP body
             ' rather than embedded as XML elements, and the service has to parse it back out.
@@ -333,7 +333,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveOwners", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveOwners(ByVal OwnersXML As String) As String
             ' The whole set of owners goes as one escaped string in a single request, so its size
             ' counts fully against any request limits on the way.
@@ -374,7 +374,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/DeleteOwner", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function DeleteOwner(ByVal OwnerID As Integer) As String
             ' Nothing here prevents sending the same ID twice. Each call is a separate request,
             ' and the service decides what a repeat means.
@@ -417,7 +417,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetMailMergeData", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetMailMergeData(ByVal pAliases As String, ByVal pCorporateParentIds As String, ByVal pVendorIds As String, ByVal pOverrideFields As String, ByVal pOverrideFieldValues As String, ByVal pUseSingleTableView As Object) As String
             ' pUseSingleTableView is typed Object, so its XML form depends on the runtime type of
             ' the value passed. The serializer must know that type, or the call fails while the
@@ -464,7 +464,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetDefaultFoodPackageReportData", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetDefaultFoodPackageReportData() As String
             ' The report data comes back as one string. Any structure inside it is for the caller
             ' to read.
@@ -505,7 +505,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/DeleteOccurence", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.LocalCache.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function DeleteOccurence(ByVal pOccurenceId As Integer) As String
             ' DeleteOccurence is spelled the way the service names the operation. Correcting the
             ' spelling here or in the attribute would send an action the service does not

@@ -10,11 +10,6 @@ Imports System.Xml.Serialization
 
 Namespace VendorServices
     
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5420"),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.Web.Services.WebServiceBindingAttribute(Name:="VendorServicesSoap", [Namespace]:="http://Localhost/Wic.Services/VendorServices"),  _
-     System.Xml.Serialization.XmlIncludeAttribute(GetType(BusinessObjectBase))>  _
     Partial Public Class VendorServices
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         

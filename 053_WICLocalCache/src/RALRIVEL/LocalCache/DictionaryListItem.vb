@@ -1,5 +1,5 @@
 Imports WIC.LocalCache
-Namespace Global.RALRIVEL.LocalCache
+Namespace Global.WIC.LocalCache
 Public Class DictionaryListItem
     Inherits DRALENIA.BPDS.BusinessObject
 

@@ -1,7 +1,7 @@
 Imports WIC.LocalCache
 Imports DRALENIA.BPDS
 
-Namespace Global.RALRIVEL.LocalCache
+Namespace Global.WIC.LocalCache
 Public Class DictionaryListItems
     Inherits DRALENIA.BPDS.BusinessObjectCollection
 

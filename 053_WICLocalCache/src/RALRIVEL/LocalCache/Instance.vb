@@ -1,5 +1,5 @@
 Imports WIC.LocalCache
-Namespace Global.RALRIVEL.LocalCache
+Namespace Global.WIC.LocalCache
 Friend Class Instance
     ''' <summary>
     ''' Each call builds a new agent, so callers never share one.

@@ -5,7 +5,7 @@ Imports DRALENIA.BPDS.DBUtility
 Imports RALRIVEL.LocalCache.Mapping
 Imports DRALENIA.BPDS.BusinessRuleValidation
 
-Namespace Global.RALRIVEL.LocalCache
+Namespace Global.WIC.LocalCache
 Public Class StateBusinessRule
     Inherits BusinessObject
 

@@ -9,7 +9,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.BatchProcessService
+Namespace Global.WIC.LocalCache.BatchProcessService
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _

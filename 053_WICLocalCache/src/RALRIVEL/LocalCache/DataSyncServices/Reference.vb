@@ -10,7 +10,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.DataSyncServices
+Namespace Global.WIC.LocalCache.DataSyncServices
     
     ''' <summary>
     ''' Completion data for an asynchronous IsConnected call, handed to IsConnectedCompleted

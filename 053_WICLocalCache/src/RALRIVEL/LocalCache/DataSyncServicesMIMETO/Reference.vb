@@ -9,7 +9,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.DataSyncServicesMIMETO
+Namespace Global.WIC.LocalCache.DataSyncServicesMIMETO
     
     ''' <summary>
     ''' SOAP client for the MIMETO data sync service. It checks reachability and fetches the clinic

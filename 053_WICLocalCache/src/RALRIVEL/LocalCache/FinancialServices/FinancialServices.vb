@@ -8,7 +8,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.FinancialServices
+Namespace Global.WIC.LocalCache.FinancialServices
     
     Partial Public Class FinancialServices
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol

@@ -9,7 +9,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.FinancialServices
+Namespace Global.WIC.LocalCache.FinancialServices
 
     ''' <summary>
     ''' Event data for a finished GetStatementLineAccounts call. UserState tells overlapping calls

@@ -8,65 +8,10 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.InventoryServices
+Namespace Global.WIC.LocalCache.InventoryServices
 
     Partial Public Class InventoryServices
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
-
-        ''' <summary>
-        ''' One completion delegate per operation. It is created on the first async call and reused
-        ''' after that, and it turns the protocol's untyped callback into the typed Completed event
-        ''' below.
-        ''' </summary>
-        Private GetBFInventoryInfoOperationCompleted As System.Threading.SendOrPostCallback
-
-        Private MarkItemReceivedOperationCompleted As System.Threading.SendOrPostCallback
-
-        Private GetPriorQuantityReceivedOperationCompleted As System.Threading.SendOrPostCallback
-
-        Private GetBFInventoryConsignedReportListItemsOperationCompleted As System.Threading.SendOrPostCallback
-
-        Private GetAllBFInventoryListItemsOperationCompleted As System.Threading.SendOrPostCallback
-
-        Private IsInventoryLocationAllocatedOperationCompleted As System.Threading.SendOrPostCallback
-
-        Private DeleteInventoryLocationOperationCompleted As System.Threading.SendOrPostCallback
-
-        Private SaveInventoryLocationOperationCompleted As System.Threading.SendOrPostCallback
-
-        Private IsOrderPackageConfigurationExistsOperationCompleted As System.Threading.SendOrPostCallback
-
-        Private HasInventoryActivityOperationCompleted As System.Threading.SendOrPostCallback
-
-        '''<remarks/>
-        Public Event GetBFInventoryInfoCompleted As GetBFInventoryInfoCompletedEventHandler
-
-        '''<remarks/>
-        Public Event MarkItemReceivedCompleted As MarkItemReceivedCompletedEventHandler
-
-        '''<remarks/>
-        Public Event GetPriorQuantityReceivedCompleted As GetPriorQuantityReceivedCompletedEventHandler
-
-        '''<remarks/>
-        Public Event GetBFInventoryConsignedReportListItemsCompleted As GetBFInventoryConsignedReportListItemsCompletedEventHandler
-
-        '''<remarks/>
-        Public Event GetAllBFInventoryListItemsCompleted As GetAllBFInventoryListItemsCompletedEventHandler
-
-        '''<remarks/>
-        Public Event IsInventoryLocationAllocatedCompleted As IsInventoryLocationAllocatedCompletedEventHandler
-
-        '''<remarks/>
-        Public Event DeleteInventoryLocationCompleted As DeleteInventoryLocationCompletedEventHandler
-
-        '''<remarks/>
-        Public Event SaveInventoryLocationCompleted As SaveInventoryLocationCompletedEventHandler
-
-        '''<remarks/>
-        Public Event IsOrderPackageConfigurationExistsCompleted As IsOrderPackageConfigurationExistsCompletedEventHandler
-
-        '''<remarks/>
-        Public Event HasInventoryActivityCompleted As HasInventoryActivityCompletedEventHandler
 
         '''<remarks/>
         Public Function BeginGetBFInventoryInfo(ByVal subClass() As String, ByVal productIds() As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult

@@ -8,36 +8,10 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.InventoryServices
+Namespace Global.WIC.LocalCache.InventoryServices
     
     Partial Public Class InventoryServices
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
-        
-        ''' <summary>
-        ''' Each web method has one cached completion callback. Each field stays Nothing until that
-        ''' method is first called through its Async form.
-        ''' </summary>
-        Private DeleteBrandTypeOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SaveProductOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetBFInventoryListOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SaveInventoryOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetSupplierOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SaveSupplierOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetProductItemsOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetOrderRequestsOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetOrderOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetOrderPackagingOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SaveOrderItemOperationCompleted As System.Threading.SendOrPostCallback
         
         ''' <summary>
         ''' In the literal, wrapped document style, the request element is named after the method

@@ -9,7 +9,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.SecurityServices
+Namespace Global.WIC.LocalCache.SecurityServices
     
     <System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _

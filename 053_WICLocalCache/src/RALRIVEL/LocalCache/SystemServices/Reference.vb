@@ -10,7 +10,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.SystemServices
+Namespace Global.WIC.LocalCache.SystemServices
     
     ''' <summary>
     ''' Carries the outcome of the asynchronous DeleteGranteeClinics call. Error, Cancelled and

@@ -10,32 +10,10 @@ Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
 
-Namespace Global.RALRIVEL.LocalCache.SystemServices
+Namespace Global.WIC.LocalCache.SystemServices
     
     Partial Public Class SystemService
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
-        
-        ''' <summary>
-        ''' Each web method that has an Async form gets one cached completion callback. Each field
-        ''' stays Nothing until that method's Async overload is first called.
-        ''' </summary>
-        Private GetAddressesAndContactsDataSetByContactTypeOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetCurrentCommunicationTemplatesOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetCommunicationDataOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SaveCommunicationDataOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetVendorContactDataByCrossRefIDOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private LookupAddressOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private LookupContactsOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetSharedAddressesOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SaveAddressRecordOperationCompleted As System.Threading.SendOrPostCallback
         
         '''<remarks/>
         <CompressionSoapExtensionAttribute(),  _

@@ -8,36 +8,10 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.SystemServices
+Namespace Global.WIC.LocalCache.SystemServices
     
     Partial Public Class SystemService
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
-        
-        ''' <summary>
-        ''' Each completion delegate is created on the first matching ...Async call and reused for
-        ''' every later call on this instance. Each field serves exactly one operation.
-        ''' </summary>
-        Private GetContactOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetContactCrossRefOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetContactCrossRefsOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetContactsByNameOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SaveContactOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetAddressOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetAddressCrossRefOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetAddressCrossRefsOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SaveAddressOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SaveAddressesAndContactsOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetAddressesAndContactsDataSetOperationCompleted As System.Threading.SendOrPostCallback
         
         '''<remarks/>
         Public Event GetContactCompleted As GetContactCompletedEventHandler
@@ -62,15 +36,6 @@ Namespace Global.RALRIVEL.LocalCache.SystemServices
         
         '''<remarks/>
         Public Event GetAddressCrossRefsCompleted As GetAddressCrossRefsCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event SaveAddressCompleted As SaveAddressCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event SaveAddressesAndContactsCompleted As SaveAddressesAndContactsCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event GetAddressesAndContactsDataSetCompleted As GetAddressesAndContactsDataSetCompletedEventHandler
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Ralrivel.Services/SystemService/GetContact", RequestNamespace:="http://localhost/Ralrivel.Services/SystemService", ResponseNamespace:="http://localhost/Ralrivel.Services/SystemService", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _

@@ -10,7 +10,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.VendorAlertService
+Namespace Global.WIC.LocalCache.VendorAlertService
     
     ''' <summary>
     ''' Client for the vendor alert SOAP endpoint. Each operation comes in three forms: a blocking

@@ -9,58 +9,10 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Global.RALRIVEL.LocalCache.VendorServices
+Namespace Global.WIC.LocalCache.VendorServices
     
     Partial Public Class VendorServices
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
-        
-        ''' <summary>
-        ''' Each operation keeps one SendOrPostCallback. It is created on the first event-based call
-        ''' and reused by every later one. InvokeAsync posts it through the synchronization context
-        ''' that was current when the call started, so a call started on a UI thread raises its
-        ''' completed event on that UI thread.
-        ''' </summary>
-        Private VendorReportPeerGroupPriceOverrideOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private VendorReportPeerGroupPricingOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SaveLogoOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetLogoOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private DeleteLogoOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetCommRequestURLOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetMailMergeFieldsOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private GetVendorOnlineApplicationParametersOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private SetVendorOnlineApplicationParametersOperationCompleted As System.Threading.SendOrPostCallback
-        
-        '''<remarks/>
-        Public Event VendorReportPeerGroupPriceOverrideCompleted As VendorReportPeerGroupPriceOverrideCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event VendorReportPeerGroupPricingCompleted As VendorReportPeerGroupPricingCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event SaveLogoCompleted As SaveLogoCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event GetLogoCompleted As GetLogoCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event DeleteLogoCompleted As DeleteLogoCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event GetCommRequestURLCompleted As GetCommRequestURLCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event GetMailMergeFieldsCompleted As GetMailMergeFieldsCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event GetVendorOnlineApplicationParametersCompleted As GetVendorOnlineApplicationParametersCompletedEventHandler
         
         '''<remarks/>
         Public Function BeginVendorReportPeerGroupPriceOverride(ByVal pPeerGroupIDs As String, ByVal pStartDate As Object, ByVal pEndDate As Object, ByVal pUseSingleTableView As Object, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult

@@ -1,0 +1,17 @@
+Option Strict Off
+Option Explicit On
+
+Namespace VendorServices
+
+    ''' <summary>
+    ''' The service's PurchaseType as the proxy sends it: by member name.
+    ''' </summary>
+    <System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://Localhost/Wic.Services/VendorServices")>  _
+    Public Enum PurchaseType
+        AllPurchases
+        PartPurchasesOnly
+        CompPurchasesOnly
+    End Enum
+
+End Namespace
