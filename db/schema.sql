@@ -23,3 +23,11 @@ CREATE TABLE Address (
     ModifyUserID varchar(20) NULL,
     ModifyDtTm datetime NULL
 );
+
+-- STATEBUSINESSRULES (053 RALRIVEL/LocalCache/Mapping/StateBusinessRuleMapping.vb): the state's business rules,
+-- read by WIC.LocalCache.BusinessRules by CATEGORYID.
+CREATE TABLE STATEBUSINESSRULES (
+    CATEGORYID varchar(50) NOT NULL PRIMARY KEY,
+    VALUE varchar(255) NULL,
+    DESCRIPTION varchar(255) NULL
+);
