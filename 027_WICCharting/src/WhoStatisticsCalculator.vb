@@ -352,7 +352,7 @@ Public Class WhoStatisticsCalculator
     ''' M and S. These members are resolved by late binding, so a wrong item type fails only at
     ''' run time.
     ''' </summary>
-    Private Sub GetProperValuesBasedOnAge(ByVal col As BusinessObjectCollection, ByVal ageInMonths As Double, ByRef L As Single, ByRef M As Single, ByRef S As Single)
+    Private Sub GetProperValuesBasedOnAge(ByVal col As System.Collections.ArrayList, ByVal ageInMonths As Double, ByRef L As Single, ByRef M As Single, ByRef S As Single)
         Dim ndx As Integer
 
         Try
@@ -382,7 +382,7 @@ Public Class WhoStatisticsCalculator
         End Try
     End Sub
 
-    Private Sub GetProperValuesBasedOnHeight(ByVal col As BusinessObjectCollection, ByVal heightInCm As Single, ByRef L As Single, ByRef M As Single, ByRef S As Single)
+    Private Sub GetProperValuesBasedOnHeight(ByVal col As System.Collections.ArrayList, ByVal heightInCm As Single, ByRef L As Single, ByRef M As Single, ByRef S As Single)
         Dim ndx As Integer
 
         Try

@@ -10,7 +10,7 @@ Imports BPDS.Com.SDC.Common
 ''' </summary>
 Public Class BreastPumpIssuance
 
-    Inherits BusinessManagerBase
+    Inherits WIC.Common.BusinessManagerBase
 
     Private mDS As dsBreastPumpIssuance
 

@@ -8,5 +8,16 @@ Public Enum BreastpumpReportTypeEnum
 	bpBreastpumpReturnToManufacture = 3
 	bpBreastpumpLoanedToLocation = 4
 	bpBreastpumpInventory = 5
+	BreastpumpIssuance = bpBreastpumpIssuance
+	BreastPumpIssuanceList = bpBreastpumpIssuance
+	BreastfeedingSuppliesIssuance = bpBreastpumpSupplyIssuance
+	InventoryClinicQuantity = bpBreastpumpSupplyIssuance
+	BreastpumpIssuanceToBFCounselor = bpBreastpumpIssuanceToCounselor
+	BreastPumpIssuanceToBreastfeedingCounselorsList = bpBreastpumpIssuanceToCounselor
+	BreastpumpReturnedToManufacturer = bpBreastpumpReturnToManufacture
+	BreastPumpsReturnedToManufacturer = bpBreastpumpReturnToManufacture
+	BreastpumpLoanedLocations = bpBreastpumpLoanedToLocation
+	BreastpumpsOnLoanList = bpBreastpumpLoanedToLocation
+	BreastpumpInventory = bpBreastpumpInventory
 	
 End Enum

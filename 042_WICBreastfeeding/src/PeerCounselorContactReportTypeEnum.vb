@@ -4,4 +4,6 @@
 Public Enum PeerCounselorContactReportTypeEnum
 	BreastfeedingContact = 0
 	PrenatalContact = 1
+	WIC_Participants = PrenatalContact
+	PrenatalWomenPeerCounselorReferralReport = PrenatalContact
 End Enum

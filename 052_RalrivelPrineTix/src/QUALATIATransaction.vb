@@ -586,6 +586,30 @@ Partial Public Class QUALATIATransaction
     End Function
 
     ''' <summary>
+    ''' Reads the COMMREQUEST row of the QUALATIA process for the SPIRIT FTP server (system
+    ''' JPMTRANSSPIRITFTP): the server, sign-on, folders and file mask that ProcessReturnFile uses.
+    ''' </summary>
+    Private Sub GetCommReqInfo()
+        Dim commRequest As New WIC.Security.CommRequest
+        commRequest.ProcessName = CommReqProcessName
+        commRequest.SystemName = CommReqSystemNameRet
+        Try
+            DBHelper.Load(commRequest)
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = System.Data.ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+        mSPIRITFTPServerName = commRequest.ServerName
+        mSPIRITFTPUserID = commRequest.CommUserID
+        mSPIRITFTPPassword = commRequest.CommPassword
+        mSPIRITFTPReceiveFromDirectory = commRequest.ReceiveFromDirectory
+        mSPIRITFTPRecieveFileMask = commRequest.ReceiveFileMask
+        mSPIRITFTPSendToDirectory = commRequest.SendToDirectory
+        mSPIRITFTPInboundFolder = commRequest.InBoundFolder
+    End Sub
+
+    ''' <summary>
     ''' Three passes run, each after a two-second wait. The loop does not stop after a download, so
     ''' a listed file is fetched on every pass. Disconnect runs even when Connect failed. The
     ''' dataset returned is always empty.

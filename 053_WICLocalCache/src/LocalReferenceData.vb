@@ -164,6 +164,7 @@ Public Class LocalReferenceData
     ''' </summary>
     Public Enum TableEnum
         Bmi = 0
+        BmiAge = Bmi
         HtAge = 1
         LengthWeightAge = 2
         LgthAge = 3

@@ -719,7 +719,7 @@ Public Class CdcStatisticsCalculator
     ''' row at or above the age, so the collection must be sorted by ascending age. The loaders add
     ''' that order.
     ''' </summary>
-    Private Sub GetProperValuesBasedOnAge(col As DRALENIA.BPDS.BusinessObjectCollection, _
+    Private Sub GetProperValuesBasedOnAge(col As System.Collections.ArrayList, _
                                           ageInMonths As Double, _
                                           ByRef L As Single, _
                                           ByRef M As Single, _
@@ -765,7 +765,7 @@ Public Class CdcStatisticsCalculator
     ''' Same lookup as by age, keyed on HeightCm. It is used for the weight-for-length and
     ''' weight-for-height tables, which are sorted by ascending height.
     ''' </summary>
-    Private Sub GetProperValuesBasedOnHeight(col As DRALENIA.BPDS.BusinessObjectCollection, _
+    Private Sub GetProperValuesBasedOnHeight(col As System.Collections.ArrayList, _
                                        heightInCm As Single, _
                                        ByRef L As Single, _
                                        ByRef M As Single, _

@@ -97,9 +97,12 @@ End Enum
 
 Public Enum StateOfficeReportEnum
     Agency = 0
+    SelectAgency = Agency
     State = 1
     Clinic = 2
+    SelectClinic = Clinic
     All = 3
+    AllAgencies = All
     Grantee = 4
     FoodCenter = 5
 End Enum
