@@ -28,6 +28,30 @@ Public Class StandInServer
         Return New DRALENIA.BPDS.DataAccess.SQLServer.SQLServerHelper("127.0.0.1," & Port, "tester", "WIC", "wic", "wic")
     End Function
 
+    ''' <summary>
+    ''' Makes the stand-in's database the workstation's local database, as SessionSettings.xml names it (T1-T4 encrypted
+    ''' with the program's key parts, offline), so the managers and business rules open it themselves.
+    ''' </summary>
+    Public Sub UseAsLocalDatabase()
+        Dim key As String = Nothing, vector As String = Nothing
+        WIC.Common.Utilities.GetParts(key, vector)
+        Dim crypto As New DRALENIA.BPDS.Security.CryptographicProvider()
+        Dim settings As New WIC.Common.SessionSettings()
+        settings.IsOnLine = False
+        settings.WicServicesURL = "http://localhost/Wic.Services/"
+        settings.LocalDataPath = Path.GetTempPath()
+        settings.T1 = crypto.Encrypt("127.0.0.1," & Port, key, vector)
+        settings.T2 = crypto.Encrypt("WIC", key, vector)
+        settings.T3 = crypto.Encrypt("wic", key, vector)
+        settings.T4 = crypto.Encrypt("wic", key, vector)
+        Dim file As String = Path.Combine(mDataFolder, "SessionSettings.xml")
+        Using writer As New StreamWriter(file)
+            Dim serializer As New Xml.Serialization.XmlSerializer(GetType(WIC.Common.SessionSettings))
+            serializer.Serialize(writer, settings)
+        End Using
+        WIC.Common.SessionSettings.Load(file)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not mProcess.HasExited Then mProcess.Kill()
         mProcess.WaitForExit(5000)
