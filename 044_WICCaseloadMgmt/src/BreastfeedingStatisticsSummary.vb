@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports DRALENIA = DRALENIA.BPDS.DataAccess
+Imports DRALENIA.BPDS.DataAccess
 Imports Wic.LocalCache
 Imports Wic.Common
 Imports Wic.Reporting

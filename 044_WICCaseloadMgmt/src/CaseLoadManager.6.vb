@@ -496,7 +496,7 @@ Partial Public Class CaseLoadManager
     ''' <param name="year">numeric value of a year</param>        
     ''' <param name="reportBy">tells what agency value has been selected like by agency,by state office or both</param>
     Public Function GetNonParticipationReasonItems(ByVal agencyId As String, ByVal month As Integer, ByVal year As Integer, ByVal reportBy As StateOfficeReportEnum) As NonParticipationReasonListItems
-        ' reportBy ALL runs only the by-agency query, STATE_OFFICE_ONLY runs only the state total,
+        ' reportBy Agency runs only the by-agency query, STATE_OFFICE_ONLY runs only the state total,
         ' and BOTH joins the two with UNION ALL. month is a calendar month 1 to 12 matched against
         ' the termination date.
         Const METHOD_NAME As String = "GetNonParticipationReasonItems"
@@ -511,9 +511,9 @@ Partial Public Class CaseLoadManager
         Try
 
 
-            ' ALL here means one row set per agency, not a single combined total. The state total
+            ' Agency here means one row set per agency, not a single combined total. The state total
             ' comes only from STATE_OFFICE_ONLY or BOTH.
-            If reportBy = StateOfficeReportEnum.ALL OrElse
+            If reportBy = StateOfficeReportEnum.Agency OrElse
                  reportBy = StateOfficeReportEnum.BOTH Then 'only append this section if a 0 or 3 is passed
 
 
@@ -650,10 +650,10 @@ Partial Public Class CaseLoadManager
 
             Dim byAgencyQuery = byAgencyStrBuilder.ToString()
             Dim stateOfficeQuery = stateOffStrBuilder.ToString()
-            ' Any value other than ALL or STATE_OFFICE_ONLY takes the union branch. Only BOTH
+            ' Any value other than Agency or STATE_OFFICE_ONLY takes the union branch. Only BOTH
             ' fills both builders, so other values send "UNION ALL" with empty sides and the query
             ' fails.
-            If reportBy = StateOfficeReportEnum.ALL Then
+            If reportBy = StateOfficeReportEnum.Agency Then
                 resultSet = DBHelper.ExecuteDataSet(byAgencyStrBuilder.ToString())
             ElseIf reportBy = StateOfficeReportEnum.STATE_OFFICE_ONLY Then
                 resultSet = DBHelper.ExecuteDataSet(stateOffStrBuilder.ToString())

@@ -21,11 +21,11 @@ Partial Public Class CaseLoadManager
         Dim newlyenrolledPartTriListItems As New NewlyEnrolledPregnancyTrimesterDetailListItems
         Try
             Dim Year As String = CType(startDate.Year, String)
-            Dim Month As String = CType(startDate.Month, String)
+            Dim Month As String = startDate.Month.ToString("00")
             Dim startCYM As String = Year & Month
 
             Year = CType(endDate.Year, String)
-            Month = CType(endDate.Month, String)
+            Month = endDate.Month.ToString("00")
             Dim endCYM As String = Year & Month
 
             filters.Add(New Filter("ParticipationCYM", OperatorType.Equal, startCYM), ComparerType.And)

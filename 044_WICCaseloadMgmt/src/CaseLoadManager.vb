@@ -308,7 +308,7 @@ Partial Public Class CaseLoadManager
 
     ''' <summary>
     ''' This builds one file item per row of the stored dual participation query for the given
-    ''' date range. Null columns are turned into type defaults by Utilities.IsNull.
+    ''' date range. Null columns are turned into type defaults by Common.Utilities.IsNull.
     ''' </summary>
     Public Function GetDualParticipationFileItems(ByVal startDate As Date, ByVal endDate As Date) As DualParticipationFileListItems
         Dim items As New DualParticipationFileListItems
@@ -330,25 +330,25 @@ Partial Public Class CaseLoadManager
             For Each rdr In rDataSet.Tables(0).DefaultView
                 item = New DualParticipationFileListItem()
                 With item
-                    .StateWicId = Utilities.IsNull(rdr("STATEWICID"), SQLDBTypeEnum.smallString)
-                    .LastName = Utilities.IsNull(rdr("LASTNAME"), SQLDBTypeEnum.smallString)
-                    .FirstName = Utilities.IsNull(rdr("FIRSTNAME"), SQLDBTypeEnum.smallString)
-                    .MiddleInitial = Utilities.IsNull(rdr("MIDDLEINITIAL"), SQLDBTypeEnum.smallString)
-                    .DateOfBirth = Utilities.IsNull(rdr("DATEOFBIRTH"), SQLDBTypeEnum.smallDateTime)
-                    .Address = Utilities.IsNull(rdr("MAILADDRESS"), SQLDBTypeEnum.smallString)
-                    .City = Utilities.IsNull(rdr("MAILCITY"), SQLDBTypeEnum.smallString)
-                    .State = Utilities.IsNull(rdr("MAILSTATE"), SQLDBTypeEnum.smallString)
-                    .EffectiveDate = Utilities.IsNull(rdr("CERTEFFECTIVEDATE"), SQLDBTypeEnum.smallDateTime)
-                    .EndDate = Utilities.IsNull(rdr("CERTENDDATE"), SQLDBTypeEnum.smallDateTime)
-                    .TerminationDate = Utilities.IsNull(rdr("CERTTERMDATE"), SQLDBTypeEnum.smallDateTime)
-                    .WICStatus = Utilities.IsNull(rdr("WICSTATUS"), SQLDBTypeEnum.smallString)
-                    .FirstUseDate = Utilities.IsNull(rdr("FIRSTUSEDATE"), SQLDBTypeEnum.smallDateTime)
-                    .LastUseDate = Utilities.IsNull(rdr("LASTUSEDATE"), SQLDBTypeEnum.smallDateTime)
-                    .IssuedDate = Utilities.IsNull(rdr("IssuedDate"), SQLDBTypeEnum.smallDateTime)
+                    .StateWicId = Common.Utilities.IsNull(rdr("STATEWICID"), SQLDBTypeEnum.smallString)
+                    .LastName = Common.Utilities.IsNull(rdr("LASTNAME"), SQLDBTypeEnum.smallString)
+                    .FirstName = Common.Utilities.IsNull(rdr("FIRSTNAME"), SQLDBTypeEnum.smallString)
+                    .MiddleInitial = Common.Utilities.IsNull(rdr("MIDDLEINITIAL"), SQLDBTypeEnum.smallString)
+                    .DateOfBirth = Common.Utilities.IsNull(rdr("DATEOFBIRTH"), SQLDBTypeEnum.smallDateTime)
+                    .Address = Common.Utilities.IsNull(rdr("MAILADDRESS"), SQLDBTypeEnum.smallString)
+                    .City = Common.Utilities.IsNull(rdr("MAILCITY"), SQLDBTypeEnum.smallString)
+                    .State = Common.Utilities.IsNull(rdr("MAILSTATE"), SQLDBTypeEnum.smallString)
+                    .EffectiveDate = Common.Utilities.IsNull(rdr("CERTEFFECTIVEDATE"), SQLDBTypeEnum.smallDateTime)
+                    .EndDate = Common.Utilities.IsNull(rdr("CERTENDDATE"), SQLDBTypeEnum.smallDateTime)
+                    .TerminationDate = Common.Utilities.IsNull(rdr("CERTTERMDATE"), SQLDBTypeEnum.smallDateTime)
+                    .WICStatus = Common.Utilities.IsNull(rdr("WICSTATUS"), SQLDBTypeEnum.smallString)
+                    .FirstUseDate = Common.Utilities.IsNull(rdr("FIRSTUSEDATE"), SQLDBTypeEnum.smallDateTime)
+                    .LastUseDate = Common.Utilities.IsNull(rdr("LASTUSEDATE"), SQLDBTypeEnum.smallDateTime)
+                    .IssuedDate = Common.Utilities.IsNull(rdr("IssuedDate"), SQLDBTypeEnum.smallDateTime)
                     ' The participation date is kept as text built from the converted date
                     ' value.
-                    .Participationdate = CStr(Utilities.IsNull(rdr("ParticipationDate"), SQLDBTypeEnum.smallDateTime))
-                    .PaidDate = Utilities.IsNull(rdr("PaidDate"), SQLDBTypeEnum.smallString)
+                    .Participationdate = CStr(Common.Utilities.IsNull(rdr("ParticipationDate"), SQLDBTypeEnum.smallDateTime))
+                    .PaidDate = Common.Utilities.IsNull(rdr("PaidDate"), SQLDBTypeEnum.smallString)
                     If Not rdr("LastCheckLastDateToUse") Is DBNull.Value Then
                         LastCheckLastDateToUse = rdr("LastCheckLastDateToUse")
                         ' The next pickup is due the day after the last check's last date to
@@ -458,7 +458,7 @@ Partial Public Class CaseLoadManager
             ' On any failure modSqlCommand.Rollback runs before the exception is passed on.
             ' Close in Finally runs on both paths.
             modSqlCommand.Rollback(DBHelper)
-            Utilities.Rethrow(exp)
+            Common.Utilities.Rethrow(exp)
         Finally
             modSqlCommand.Close(DBHelper)
         End Try

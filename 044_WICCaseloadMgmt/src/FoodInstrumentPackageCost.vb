@@ -22,6 +22,7 @@ Public Class FoodInstrumentPackageCost
        Public Const giRPT_BY_ALL As Int32 = 3 'this should equal the value in delFood.aspx (Report by:)
 
 	Private Const USERNAME As String = "USERNAME"
+	Private Const cCRLF As String = vbCrLf
 
 	''' <summary>
 	''' VB array bounds are upper bounds, so this has 13 slots (0 to 12). Only 1 to 12 are used,
@@ -115,7 +116,7 @@ Public Class FoodInstrumentPackageCost
                    ' From here on, every SQL statement uses msFedStart_CCYYMM through
                    ' msCurr_CCYYMM as its window. In this branch the window ends at the current
                    ' month-end month from the process control.
-                   msFedStart_CCYYMM = GetYearMonth(mProcessControl.FederalCurrentYearStartDate)
+                   msFedStart_CCYYMM = Common.Utilities.GetYearMonth(mProcessControl.FederalCurrentYearStartDate)
 
                    '13-Feb-2013 - QA defect 199
                    sFedEnd_CCYYMM = CDbl(Right(msFedStart_CCYYMM, 2)) - 1
@@ -134,8 +135,8 @@ Public Class FoodInstrumentPackageCost
                    ' fiscal start is derived from that month rather than taken straight from the
                    ' process control.
                    msCurr_CCYYMM = mSelectedYearMonth
-                   msFedStartDate = DetermineFedStartDate(mProcessControl.FederalCurrentYearStartDate, mSelectedYearMonth)
-                   msFedStart_CCYYMM = DetermineFedStartCCYYMM(msFedStartDate, mSelectedYearMonth)
+                   msFedStartDate = Common.Utilities.DetermineFedStartDate(mProcessControl.FederalCurrentYearStartDate, mSelectedYearMonth)
+                   msFedStart_CCYYMM = Common.Utilities.DetermineFedStartCCYYMM(msFedStartDate, mSelectedYearMonth)
                End If
 
 

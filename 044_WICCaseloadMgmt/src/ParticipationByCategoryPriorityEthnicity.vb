@@ -124,8 +124,8 @@ Public Class ParticipationByCategoryPriorityEthnicity
             Else
                 msMonthEndDate = mMonthEndDate
                 msCurr_CCYYMM = mSelectedYearMonth
-                msFedStartDate = Utilities.DetermineFedStartDate(mProcessControl.FederalCurrentYearStartDate, mSelectedYearMonth)
-                msFedStart_CCYYMM = Utilities.DetermineFedStartCCYYMM(msFedStartDate, mSelectedYearMonth)
+                msFedStartDate = Common.Utilities.DetermineFedStartDate(mProcessControl.FederalCurrentYearStartDate, mSelectedYearMonth)
+                msFedStart_CCYYMM = Common.Utilities.DetermineFedStartCCYYMM(msFedStartDate, mSelectedYearMonth)
                 ' Federal year is the start year plus one, for example a start CCYYMM of 202310
                 ' gives 2024, stored as text.
                 msFedYear_CCYY = CDbl(Left(msFedStart_CCYYMM, 4)) + 1

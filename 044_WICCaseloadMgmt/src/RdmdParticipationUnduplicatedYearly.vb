@@ -79,8 +79,8 @@ Public Class RdmdParticipationUnduplicatedYearly
                 msMonthEndDate = CType(mMonthEndDate, String)
                 msCurr_CCYYMM = mSelectedYearMonth
                 ' Set parameters for the start of Fiscal Year
-                msFedStartDate = Utilities.DetermineFedStartDate(CType(mProcessControl.FederalCurrentYearStartDate, String), mSelectedYearMonth)
-                msFedStart_CCYYMM = Utilities.DetermineFedStartCCYYMM(CType(msFedStartDate, String), mSelectedYearMonth)
+                msFedStartDate = Common.Utilities.DetermineFedStartDate(CType(mProcessControl.FederalCurrentYearStartDate, String), mSelectedYearMonth)
+                msFedStart_CCYYMM = Common.Utilities.DetermineFedStartCCYYMM(CType(msFedStartDate, String), mSelectedYearMonth)
                 ' The federal year is the one after the start year: a start of 201410 gives
                 ' "2015".
                 msFedYear_CCYY = (CType(Left(msFedStart_CCYYMM, 4), Double) + 1).ToString

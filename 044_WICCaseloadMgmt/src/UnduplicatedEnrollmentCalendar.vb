@@ -74,13 +74,13 @@ Public Class UnduplicatedEnrollmentCalendar
                 msMonthEndDate = mMonthEndDate
                 msCurr_CCYYMM = (mProcessControl.CurrentMonthEndDateYYYYMM)
                 msCalStartDate = (mProcessControl.CalendarCurrentYearStartDate)
-                msCalStart_CCYYMM = DetermineCalStartCCYYMM(mProcessControl.CalendarMonthEndDate)
+                msCalStart_CCYYMM = Common.Utilities.DetermineCalStartCCYYMM(mProcessControl.CalendarMonthEndDate)
                 msCalYear_CCYY = (mProcessControl.CalendarYear)
             Else
                 msMonthEndDate = mMonthEndDate
                 msCurr_CCYYMM = (mSelectedYearMonth)
-                msCalStartDate = DetermineCalStartDate(mProcessControl.CalendarCurrentYearStartDate, mSelectedYearMonth)
-                msCalStart_CCYYMM = DetermineCalStartCCYYMM(msCalStartDate)
+                msCalStartDate = Common.Utilities.DetermineCalStartDate(mProcessControl.CalendarCurrentYearStartDate, mSelectedYearMonth)
+                msCalStart_CCYYMM = Common.Utilities.DetermineCalStartCCYYMM(msCalStartDate)
                 ' The calendar year is the first four characters of the start CCYYMM. It is
                 ' matched against FiscalYear in the WHERE clause.
                 msCalYear_CCYY = Left(msCalStart_CCYYMM, 4)

@@ -1,12 +1,11 @@
 Imports WIC.CaseloadMgmt
-Namespace Global.RALRIVEL.CaseloadMgmt
+Namespace Global.WIC.CaseloadMgmt
 Partial Public Class dsClinicActivity
     Inherits Global.System.Data.DataSet
 
     Partial Public Class StateClinicActivityRow
         Inherits Global.System.Data.DataRow
 
-        Private tableStateClinicActivity As StateClinicActivityDataTable
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
         Public Property TAug() As Integer

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports WIC.CaseloadMgmt
-Namespace Global.RALRIVEL.CaseloadMgmt
+Namespace Global.WIC.CaseloadMgmt
 '''<summary>
 '''Represents a strongly typed in-memory cache of data.
 '''</summary>

@@ -83,6 +83,15 @@ End Enum
 Public Enum InvokedFromTypeEnum
     UserInterface
     EndOfMonthProcess
+    MonthEnd = EndOfMonthProcess
+    MONTH_END = EndOfMonthProcess
+    MainMenu = EndOfMonthProcess
+    Menu = EndOfMonthProcess
+    MonthEndRun = EndOfMonthProcess
+    MonthReports = EndOfMonthProcess
+    Online = EndOfMonthProcess
+    RPTDAG = EndOfMonthProcess
+    RtoMnthEnd = EndOfMonthProcess
 End Enum
 
 Public Enum SQLDBTypeEnum
@@ -93,18 +102,50 @@ Public Enum SQLDBTypeEnum
     ftSingle
     ftDouble
     ftCurrency
+    StringType = ftString
+    smallString = ftString
+    smallDateTime = ftDate
 End Enum
 
 Public Enum StateOfficeReportEnum
     Agency = 0
     SelectAgency = Agency
+    ByAgency = Agency
+    AgencyServiceSite = Agency
+    GetCaseLoadByAgencyReport = Agency
+    IncludeAllAgencies = Agency
+    LocalAgency = Agency
+    LocalOffice = Agency
+    STOFSELECTEDAGENCY = Agency
+    StateWithinAgency = Agency
     State = 1
+    ByState = State
+    GetCaseLoadAcrossNetwork = State
+    STATE_OFFICE = State
+    STATE_OFFICE_ONLY = State
+    STOFALLSTATES = State
+    StateOffice = State
+    StateServiceSite = State
+    SummaryOnly = State
     Clinic = 2
     SelectClinic = Clinic
+    ByAgencySite = Clinic
+    ReportOption2 = Clinic
+    ServiceSite = Clinic
+    Site = Clinic
     All = 3
     AllAgencies = All
+    Both = All
+    AgencyByState = All
+    Country = All
+    GetCaseLoadByAgencyReportWithStateTotal = All
+    IncludeAllAgenciesAndSummary = All
+    ReportByAll = All
+    SelectAllOptions = All
+    STOFALLAGENCIES = All
     Grantee = 4
     FoodCenter = 5
+    AllAgenciesAllSites = 6
 End Enum
 
 ''' <summary>
