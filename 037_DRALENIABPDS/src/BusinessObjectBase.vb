@@ -48,6 +48,11 @@ Public Class BusinessObjectCollection
     ''' Stays Nothing until the first Delete or an explicit assignment, so readers must test for
     ''' Nothing. Revert, Clear and Compact leave it untouched.
     ''' </summary>
+    Protected ReadOnly Property List() As IList
+        Get
+            Return Me
+        End Get
+    End Property
     Private mDeleteditems As ArrayList
     Property DeletedItems() As ArrayList
         Get

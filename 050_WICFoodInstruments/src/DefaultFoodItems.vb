@@ -6,7 +6,7 @@ Public Class DefaultFoodItems
 	''' <summary>
 	''' Hides the base indexer so callers get a DefaultFoodItem without casting.
 	''' </summary>
-	Public Shadows ReadOnly Property Item(ByVal index As Int32) As DefaultFoodItem
+	Default Public Shadows ReadOnly Property Item(ByVal index As Int32) As DefaultFoodItem
 		Get
 			Return DirectCast(MyBase.Item(index), DefaultFoodItem)
 		End Get

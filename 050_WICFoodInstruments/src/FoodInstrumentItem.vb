@@ -253,7 +253,7 @@ Public Class FoodInstrumentItem
 
         ' Any category other than the cash value one clears the flag, so a later call with
         ' another category overwrites an earlier True.
-        If BaseFoodCategoryID = BaseFoodCategory.CashValue Then
+        If BaseFoodCategoryID = WIC.Common.Enums.BaseFoodCategory.CashValue Then
             mIsCashValueFoodItem = True
         Else
             mIsCashValueFoodItem = False

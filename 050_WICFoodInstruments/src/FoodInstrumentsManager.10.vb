@@ -194,7 +194,7 @@ Partial Public Class FoodInstrumentsManager
             ' This closes the connection whenever it is open, without the inTransaction check
             ' that the other methods use.
             If Not DBHelper.DatabaseConnection Is Nothing AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
-                Me.CloseConnection()
+                DBHelper.DatabaseConnection.Close()
 
             End If
             If cmd IsNot Nothing Then

@@ -120,18 +120,6 @@ Partial Public Class FoodInstrumentsManager
         Return sqlToRunTemp.ToString
     End Function
 
-    ''' <summary>
-    ''' Doubles each single quote so the value can sit inside a single-quoted T-SQL literal; O'Neil
-    ''' becomes O''Neil. This only covers quoted positions. Nothing is returned unchanged and
-    ''' concatenates as an empty string.
-    ''' </summary>
-    Private Shared Function EscapeSqlLiteral(ByVal value As String) As String
-        If value Is Nothing Then
-            Return value
-        End If
-        Return value.Replace("'", "''")
-    End Function
-
 #Region " Top Up Food Package Stuff "
     'TFS 4506/2959 Get the maximum limit from the database
     Public Function GetMaximumBaseFoodLimit(ByVal wicStatusCode As String, ByVal ageCategoryId As String, ByVal BFAmount As String, ByVal basefoodcategoryid As String, ByVal postpartumId As Integer) As String

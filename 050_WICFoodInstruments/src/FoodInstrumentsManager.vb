@@ -330,8 +330,8 @@ Partial Public Class FoodInstrumentsManager
             command.CommandType = CommandType.StoredProcedure
             With adapAllFIPaidWithoutIssuance
                 .SelectCommand = command
-                ' The procedure's result fills only the "aa" table of the typed dataset.
-                .Fill(dataSet.aa)
+                ' The procedure's result fills the dataset's one table, dsPaidWithoutIssuance.
+                .Fill(dataSet.dsPaidWithoutIssuance)
             End With
             Return dataSet
 

@@ -60,8 +60,8 @@ Public Class FruitsVegetablesCheckRedemptionAnalysis
 
         Try
             ' This date string is also built month first, so the same culture rule applies.
-            Dim FirstOfMonth As Date = Microsoft.VisualBasic.CDate(month.ToString & "/01/" & year.ToString)
-            Dim LastOfMonth As Date = GetLastDayofMonth(Microsoft.VisualBasic.CDate(month.ToString & "/01/" & year.ToString))
+            Dim FirstOfMonth As Date = CDate(month.ToString & "/01/" & year.ToString)
+            Dim LastOfMonth As Date = GetLastDayofMonth(CDate(month.ToString & "/01/" & year.ToString))
 
             If ByVendor = True Then
 

@@ -18,7 +18,7 @@ Public Class ItemPurchaseSizes
 
     Private CurrentQty() As Integer
 
-    Public Shadows ReadOnly Property Item(ByVal index As Integer) As ItemPurchaseSize
+    Default Public Shadows ReadOnly Property Item(ByVal index As Integer) As ItemPurchaseSize
         Get
             Return CType(MyBase.Item(index), ItemPurchaseSize)
         End Get

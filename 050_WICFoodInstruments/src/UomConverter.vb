@@ -77,7 +77,7 @@ Public Class UomConverter
     ''' conversion.
     ''' </summary>
     Private Sub Load()
-        If mBaseFoodCategoryId = BaseFoodCategory.Formula Then
+        If mBaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
             mFactor = mFormulaYield
             If mFactor = 0 Then
                 mFactor = 1

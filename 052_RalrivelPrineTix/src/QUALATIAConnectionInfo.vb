@@ -648,4 +648,29 @@ Public Class QUALATIAConnectionInfo
 
         End Try
     End Sub
+    ''' <summary>
+    ''' Fills the settings rows from EBTCONNECTIONINFO (one row per NAME), and the row JPMTRANSSPIRITFTP from
+    ''' COMMREQUEST.INBOUNDFOLDER of that system, where SaveEBTConnectionInfo writes them back.
+    ''' </summary>
+    Public Sub LoadConnectionInfo()
+        Dim command As New SqlClient.SqlCommand("SELECT NAME, VALUE FROM dbo.EBTCONNECTIONINFO", DirectCast(DBHelper.DatabaseConnection, SqlClient.SqlConnection), DirectCast(DBHelper.Transaction, SqlClient.SqlTransaction))
+        Try
+            ds.ConnectionInfo.Clear()
+            Using reader As SqlClient.SqlDataReader = command.ExecuteReader()
+                While reader.Read()
+                    ds.ConnectionInfo.AddConnectionInfoRow(CStr(reader(0)).Trim, If(reader.IsDBNull(1), "", CStr(reader(1))), "")
+                End While
+            End Using
+            command.CommandText = "SELECT INBOUNDFOLDER FROM dbo.COMMREQUEST WHERE SYSTEMNAME = @SystemName"
+            command.Parameters.AddWithValue("@SystemName", "JPMTRANSSPIRITFTP")
+            Dim inboundFolder As Object = command.ExecuteScalar()
+            If inboundFolder IsNot Nothing AndAlso Not IsDBNull(inboundFolder) Then
+                ds.ConnectionInfo.AddConnectionInfoRow("JPMTRANSSPIRITFTP", CStr(inboundFolder), "")
+            End If
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Sub
 End Class

@@ -458,6 +458,7 @@ Public Class Dictionary
         dcProrationRule = 173
         dcMeasurementSource = 174
         dcAplType = 175
+    UnitOfMeasure = dcUnitOfMeasure
     End Enum
 
     Private Shared m_ReferenceDictionary As DataView

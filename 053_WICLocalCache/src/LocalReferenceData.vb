@@ -250,6 +250,15 @@ Public Class LocalReferenceData
         AllLocations = 83
         RequiredFields = 84
         MonitorArea = 85
+        ITEM_PURCHASE_SIZE = ItemPurchaseSize
+        FOOD_DISTRIBUTION_ITEM = FoodDistributionItem
+        DistributionItem = FoodDistributionItem
+        DistributionItems = FoodDistributionItem
+        FoodItemFormulas = FoodItemFormula
+        DefaultFoodItems = DefaultFoodItem
+        AgeCategories = AgeCategory
+        BaseFoodCategories = BaseFoodCategory
+        FoodItems = FoodItem
     End Enum
 
     Private mDataPath As String

@@ -1,4 +1,3 @@
-Imports DRALENIA.BPDS.DataAccess
 Imports DRALENIA.BPDS.DataAccess.Base
 Imports DRALENIA.BPDS.DataAccess.MappingExtentions
 

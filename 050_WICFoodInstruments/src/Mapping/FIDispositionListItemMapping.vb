@@ -1,4 +1,3 @@
-Imports DRALENIA.BPDS.DataAccess
 Imports DRALENIA.BPDS.DataAccess.Base
 Imports DRALENIA.BPDS.DataAccess.MappingExtentions
 
@@ -83,7 +82,7 @@ Namespace Mapping
                                       DataType:="Decimal", ExternalDataType:=DataType.UINTEGER, fieldType:=FieldMapping.FieldTypeEnum.Number))
 
                 ' IsRejected is the only Boolean column in this view.
-                .Add(New FieldMapping("IsRejected", "IsRejected", False, DataType.BOOLEAN))
+                .Add(New FieldMapping("IsRejected", "IsRejected", False, "Boolean", DataType.BOOLEAN))
                 .Add(New FieldMapping("Mailed", "Mailed", False, DataType.CHAR, length:=1))
                 ' The creating user is up to 50 characters here but 20 in the history and audit
                 ' mappings. A value longer than 20 read here will not fit those.

@@ -1,4 +1,3 @@
-Imports DRALENIA.BPDS.DataAccess
 Imports DRALENIA.BPDS.DataAccess.Base
 Imports DRALENIA.BPDS.DataAccess.MappingExtentions
 
@@ -26,7 +25,7 @@ Namespace Mapping
                                       DataType:="Int32", ExternalDataType:=DataType.UINTEGER))
                 .Add(New FieldMapping("StateWicId", "STATEWICID", False, DataType.CHAR, length:=8))
                 .Add(New FieldMapping("SerialNumber", "SERIALNO", False, DataType.CHAR, length:=8))
-                .Add(New FieldMapping("Reprint", "Reprint", False, DataType.BOOLEAN))
+                .Add(New FieldMapping("Reprint", "Reprint", False, "Boolean", DataType.BOOLEAN))
                 .Add(New FieldMapping("PaidDate", "PAIDDATE", False, DataType.DATE))
                 ' PaidAmt is Decimal with a length of 6. The disposition views expose the same
                 ' kind of value as PaidAmount.
@@ -43,8 +42,8 @@ Namespace Mapping
                 ' column of the same name.
                 .Add(New FieldMapping("VoidReason", "VoidReason", False, DataType.CHAR, length:=100))
 
-                .Add(New FieldMapping("DirectShip", "DirectShip", False, DataType.BOOLEAN))
-                .Add(New FieldMapping("HasShoppingList", "HasShoppingList", False, DataType.BOOLEAN))
+                .Add(New FieldMapping("DirectShip", "DirectShip", False, "Boolean", DataType.BOOLEAN))
+                .Add(New FieldMapping("HasShoppingList", "HasShoppingList", False, "Boolean", DataType.BOOLEAN))
                 ' ESignatureData reads the column CSignature and is capped at 500 characters.
                 .Add(New FieldMapping("ESignatureData", "CSignature", False, DataType.CHAR, length:=500))
 

@@ -5,7 +5,7 @@ Public Module modExtensions
         ' A "/" in a custom format is replaced by the current culture's date separator.
         Return dt.ToString("MM/dd/yyyy")
     End Function
-    Public Function FloorCent(ByVal d As Decimal) As Decimal
+    <System.Runtime.CompilerServices.Extension()> Public Function FloorCent(ByVal d As Decimal) As Decimal
         ' Rounds toward negative infinity at two decimals: 1.239 gives 1.23 and -1.231 gives
         ' -1.24.
         Return Math.Floor(d * 100) / 100

@@ -105,6 +105,13 @@ Public Enum SQLDBTypeEnum
     StringType = ftString
     smallString = ftString
     smallDateTime = ftDate
+    VarChar = ftString
+    DateTime = ftDate
+    [Date] = ftDate
+    Money = ftCurrency
+    Float = ftDouble
+    [Integer] = ftInteger
+    Int = ftInteger
 End Enum
 
 Public Enum StateOfficeReportEnum
@@ -183,6 +190,8 @@ Public Enum ModeEnum
     [Void]
     LostStolen
     CustodyChange
+    Reprint = LostStolen
+    PriorityChange = CustodyChange
 End Enum
 
 ''' <summary>
@@ -194,6 +203,7 @@ Public Enum BenefitsRePrintReasonEnum
     brprLostStolen = 2
     brprCustodyChange = 3
     brprReplaced
+    LostStolenDamaged = brprLostStolen
 End Enum
 
 ''' <summary>

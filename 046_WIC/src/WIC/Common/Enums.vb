@@ -8,6 +8,13 @@ Namespace WIC.Common
         ''' Values are explicit, so reordering members keeps the stored numbers. DeliverySystemType
         ''' below holds a similar list as letter codes, and nothing here maps one to the other.
         ''' </summary>
+        Public Enum PackageSize
+            Full = 0
+            ThreeFourth = 1
+            Half = 2
+            Quarter = 3
+        End Enum
+
         Public Enum IssuanceType
             Checks = 0
             Vouchers = 1

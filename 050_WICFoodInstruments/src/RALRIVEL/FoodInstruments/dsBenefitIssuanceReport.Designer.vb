@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports WIC.FoodInstruments
-Namespace Global.RALRIVEL.FoodInstruments
+Namespace Global.WIC.FoodInstruments
 '''<summary>
 '''Represents a strongly typed in-memory cache of data.
 '''</summary>

@@ -1,5 +1,5 @@
 Imports WIC.FoodInstruments
-Namespace Global.RALRIVEL.FoodInstruments
+Namespace Global.WIC.FoodInstruments
 Partial Public Class dsRiskFactorAssociations
     Inherits Global.System.Data.DataSet
     
