@@ -394,6 +394,7 @@ Public Class Dictionary
         dcInventoryItemStatus = 114
         dcVendorTermReason = 115
         dcRebateAccountTransaction = 116
+        Rebate_Account_Transaction_Code = dcRebateAccountTransaction
         dcProductClass = 117
         dcProductSubClass = 118
         dcProductUnitOfMeasure = 119

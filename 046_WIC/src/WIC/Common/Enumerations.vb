@@ -92,6 +92,7 @@ Public Enum InvokedFromTypeEnum
     Online = EndOfMonthProcess
     RPTDAG = EndOfMonthProcess
     RtoMnthEnd = EndOfMonthProcess
+    Reports = EndOfMonthProcess
 End Enum
 
 Public Enum SQLDBTypeEnum
@@ -125,6 +126,7 @@ Public Enum StateOfficeReportEnum
     LocalOffice = Agency
     STOFSELECTEDAGENCY = Agency
     StateWithinAgency = Agency
+    AgencyReport = Agency
     State = 1
     ByState = State
     GetCaseLoadAcrossNetwork = State
@@ -134,12 +136,14 @@ Public Enum StateOfficeReportEnum
     StateOffice = State
     StateServiceSite = State
     SummaryOnly = State
+    StateReport = State
     Clinic = 2
     SelectClinic = Clinic
     ByAgencySite = Clinic
     ReportOption2 = Clinic
     ServiceSite = Clinic
     Site = Clinic
+    ClinicReport = Clinic
     All = 3
     AllAgencies = All
     Both = All
@@ -150,6 +154,9 @@ Public Enum StateOfficeReportEnum
     ReportByAll = All
     SelectAllOptions = All
     STOFALLAGENCIES = All
+    AllOfficeReport = All
+    ManagingAgency = All
+    SupplierReport = All
     Grantee = 4
     FoodCenter = 5
     AllAgenciesAllSites = 6

@@ -34,8 +34,11 @@ Namespace WIC.Common
         ''' </summary>
         Public Enum BankExceptionActionID
             Edit = 1
+            Modified_from_Bank_Form = Edit
             Post = 2
+            Posted = Post
             Swap = 3
+            Swapped = Swap
         End Enum
 
         ''' <summary>
