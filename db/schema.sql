@@ -70,3 +70,10613 @@ CREATE TABLE INVENTORYCONSIGNEDTRANS (
     MODIFYUSERID char(20) NULL,
     MODIFYDTTM datetime NULL
 );
+
+-- The tables below come from the FieldMappings classes of every part, grouped by the part of their mapping file(s).
+-- Several mappings of one table (names compared without case) give the union of their columns. Types: DataType
+-- Numeric gives int (decimal(18,2) for a Decimal property, float for Double), VarChar/Character give varchar(n)
+-- (varchar(1) 'Y'/'N' for a Boolean property), DateTime gives datetime, Bool gives bit, Blob gives image. Keys are
+-- the mapping's primary-key columns. Names of views (V_...) and list items over joins are tables here.
+
+-- ======== 012_WICNonWicApp
+
+-- NonWicNote: NonWicNoteMapping.vb
+CREATE TABLE NonWicNote (
+    NonWicNoteID int NOT NULL,
+    NONWICWOMANID int NULL,
+    TEXT varchar(4000) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (NonWicNoteID)
+);
+
+-- NonWicWoman: Mapping/NonWicWomanMapping.vb
+CREATE TABLE NonWicWoman (
+    NonWicWomanId int NOT NULL,
+    LastName varchar(25) NULL,
+    FirstName varchar(20) NULL,
+    MiddleInitial varchar(1) NULL,
+    MailAddress varchar(50) NULL,
+    MailCity varchar(30) NULL,
+    MailState varchar(2) NULL,
+    MailZip varchar(9) NULL,
+    Telephone1 varchar(10) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDTTM datetime NULL,
+    ModifyUserId varchar(20) NULL,
+    ModifyDTTM datetime NULL,
+    PRIMARY KEY (NonWicWomanId)
+);
+
+-- NonWicWomanInfant: Mapping/NonWicInfantMapping.vb
+CREATE TABLE NonWicWomanInfant (
+    NONWICWOMANINFANTID int NOT NULL,
+    NonWicWomanId int NOT NULL,
+    LastName varchar(25) NULL,
+    FirstName varchar(20) NULL,
+    MiddleInitial varchar(1) NULL,
+    DateOfBirth datetime NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDTTM datetime NULL,
+    ModifyUserId varchar(20) NULL,
+    ModifyDTTM datetime NULL,
+    PRIMARY KEY (NONWICWOMANINFANTID, NonWicWomanId)
+);
+
+-- V_NONWICWOMANINFANTLIST (a view in the product; a table here): Mapping/NonWicWomanInfantListItemMapping.vb
+CREATE TABLE V_NONWICWOMANINFANTLIST (
+    NonWicWomanId int NULL,
+    LastName varchar(25) NULL,
+    FirstName varchar(20) NULL,
+    MiddleInitial varchar(1) NULL,
+    Address varchar(50) NULL,
+    City varchar(30) NULL,
+    State varchar(2) NULL,
+    ZipCode varchar(9) NULL,
+    Telephone varchar(10) NULL,
+    InfantDOB datetime NULL,
+    InfantLastName varchar(25) NULL,
+    InfantFirstName varchar(20) NULL,
+    InfantMiddleInitial varchar(1) NULL
+);
+
+-- ======== 022_WICUtilities
+
+-- AGENCY: Mapping/AgencyMapping.vb
+CREATE TABLE AGENCY (
+    AGENCYID varchar(3) NOT NULL,
+    FAIRHEARINGOFFICERNAME varchar(50) NULL,
+    FAIRHEARINGOFFICERTELEPHONE varchar(10) NULL,
+    NAME varchar(50) NULL,
+    ADDRESS varchar(50) NULL,
+    CITY varchar(30) NULL,
+    ZIPCODE varchar(9) NULL,
+    TELEPHONE varchar(20) NULL,
+    RequireMedicalClinic varchar(1) NULL,
+    RequireMedicalProvider varchar(1) NULL,
+    HIDDENAGENCY varchar(1) NULL,
+    STATEWIDE varchar(1) NULL,
+    STATECD varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYID)
+);
+
+-- COUNTY: Mapping/CountyMapping.vb
+CREATE TABLE COUNTY (
+    COUNTYCD varchar(3) NOT NULL,
+    NAME varchar(30) NULL,
+    FIPSCODE varchar(4) NULL,
+    STATECD varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (COUNTYCD)
+);
+
+-- COUNTYCITYBYZIP: Mapping/CountyCityByZipMapping.vb
+CREATE TABLE COUNTYCITYBYZIP (
+    COUNTYCITYZIPID int NOT NULL,
+    COUNTYCD varchar(3) NULL,
+    LOCALMUNICIPALITYID varchar(9) NULL,
+    ZIPCODE varchar(9) NOT NULL,
+    STATECD varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (COUNTYCITYZIPID, ZIPCODE)
+);
+
+-- GRANTEECLINIC: Mapping/GranteeClinicMapping.vb
+CREATE TABLE GRANTEECLINIC (
+    GRANTEEID int NOT NULL,
+    AGENCYID varchar(3) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (GRANTEEID, AGENCYID)
+);
+
+-- HIGHRISKVOLSCORE: Mapping/HighRiskVolumeScoreMapping.vb
+CREATE TABLE HIGHRISKVOLSCORE (
+    EFFECTIVEDATE datetime NOT NULL,
+    VOLUMESCORE int NOT NULL,
+    LOWAMOUNT int NULL,
+    HIGHAMOUNT int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EFFECTIVEDATE, VOLUMESCORE)
+);
+
+-- LEGALMUNICIPALITY: Mapping/LegalMunicipalityMapping.vb
+CREATE TABLE LEGALMUNICIPALITY (
+    LEGALMUNICIPALITYID varchar(4) NOT NULL,
+    COUNTYCD varchar(3) NULL,
+    NAME varchar(30) NULL,
+    MUNICIPALITYFIPSCODE varchar(5) NULL,
+    ALTITUDEID varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (LEGALMUNICIPALITYID)
+);
+
+-- LOCALMUNICIPALITY: Mapping/LocalMunicipalityMapping.vb
+CREATE TABLE LOCALMUNICIPALITY (
+    LOCALMUNICIPALITYID varchar(4) NOT NULL,
+    LEGALMUNICIPALITYID varchar(4) NULL,
+    COUNTYCD varchar(3) NULL,
+    NAME varchar(30) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (LOCALMUNICIPALITYID)
+);
+
+-- OUTREACHAGENCY: Mapping/OutreachAgencyMapping.vb
+CREATE TABLE OUTREACHAGENCY (
+    OUTREACHAGENCYID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    ORGANIZATIONNAME varchar(30) NULL,
+    CONTACTNAME varchar(50) NULL,
+    ADDRESS varchar(50) NULL,
+    CITY varchar(30) NULL,
+    STATECD varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    TELEPHONE varchar(10) NULL,
+    COUNTYCD varchar(3) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (OUTREACHAGENCYID)
+);
+
+-- PROCESSCONTROL: Mapping/ProcessControlMapping.vb
+CREATE TABLE PROCESSCONTROL (
+    PROCESSCONTROLID decimal(18,2) NOT NULL,
+    NEXTMONTHENDDT datetime NULL,
+    CURRENTMONTHENDDT datetime NULL,
+    PRIORMONTHENDDT datetime NULL,
+    CLOSEMONTHENDDT datetime NULL,
+    CALMONTHENDDT datetime NULL,
+    CALCURQTRSTARTDT datetime NULL,
+    CALCURQTRSTOPDT datetime NULL,
+    CALCURHALFYRSTARTDT datetime NULL,
+    CALCURHALFYRSTOPDT datetime NULL,
+    CALCURYRSTARTDT datetime NULL,
+    CALCURYRSTOPDT datetime NULL,
+    FEDCURQTRSTARTDT datetime NULL,
+    FEDCURQTRSTOPDT datetime NULL,
+    FEDCURHALFYRSTARTDT datetime NULL,
+    FEDCURHALFYRSTOPDT datetime NULL,
+    FEDCURYRSTARTDT datetime NULL,
+    FEDCURYRSTOPDT datetime NULL,
+    STATECURQTRSTARTDT datetime NULL,
+    STATECURQTRSTOPDT datetime NULL,
+    STATECURHALFYRSTARTDT datetime NULL,
+    STATECURHALFYRSTOPDT datetime NULL,
+    STATECURYRSTARTDT datetime NULL,
+    STATECURYRSTOPDT datetime NULL,
+    FMRPTSTARTMM decimal(18,2) NULL,
+    FMRPTENDMM decimal(18,2) NULL,
+    FMISSSTARTMM decimal(18,2) NULL,
+    FMISSENDMM decimal(18,2) NULL,
+    FMYR decimal(18,2) NULL,
+    FIARCHIVEDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PROCESSCONTROLID)
+);
+
+-- REFDICTIONARYCATEGORY: Mapping/RefDictionaryCategoryMapping.vb
+CREATE TABLE REFDICTIONARYCATEGORY (
+    CATEGORY varchar(20) NOT NULL,
+    DESCRIPTION varchar(135) NULL,
+    STATEDEFINED varchar(1) NULL,
+    VALUETYPE varchar(1) NULL,
+    VALUELENGTH int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CATEGORY)
+);
+
+-- REFERENCEDICTIONARY: Mapping/ReferenceDictionaryItemMapping.vb
+CREATE TABLE REFERENCEDICTIONARY (
+    CATEGORY varchar(20) NOT NULL,
+    EXTERNALID varchar(10) NOT NULL,
+    DESCRIPTION varchar(135) NULL,
+    SORTVALUE int NULL,
+    ACTIVE varchar(1) NULL,
+    SYSTEMDEFINED varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    HIDDEN varchar(1) NULL,
+    PRIMARY KEY (CATEGORY, EXTERNALID)
+);
+
+-- REFERENCETABLECATALOG: Mapping/ReferenceTableMapping.vb
+CREATE TABLE REFERENCETABLECATALOG (
+    REFERENCETABLECATALOGID varchar(40) NOT NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (REFERENCETABLECATALOGID)
+);
+
+-- REQUIREDFIELDS: Mapping/RequiredFieldMapping.vb
+CREATE TABLE REQUIREDFIELDS (
+    FieldID int NOT NULL,
+    Feature varchar(25) NULL,
+    WICCategory varchar(1) NULL,
+    DisplayText varchar(50) NULL,
+    CertificationType varchar(1) NULL,
+    Required varchar(1) NULL,
+    CreateUserId varchar(20) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserId varchar(20) NULL,
+    ModifyDttm datetime NULL,
+    PRIMARY KEY (FieldID)
+);
+
+-- SERVICESITE: Mapping/ClinicMapping.vb, Mapping/ServiceSiteMapping.vb
+CREATE TABLE SERVICESITE (
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    COUNTYCD varchar(3) NULL,
+    AREACODE varchar(3) NULL,
+    ISSUANCEFREQUENCY varchar(1) NULL,
+    FOLLOWUPMETHOD varchar(1) NULL,
+    FOLLOWUPFREQUENCY varchar(1) NULL,
+    INTROJUICE varchar(2) NULL,
+    INTROCEREAL varchar(2) NULL,
+    CHECKSREQUIRED int NULL,
+    DEFAULTLANGUAGE varchar(1) NULL,
+    CHECKEDOUT varchar(1) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    ADDRESS varchar(50) NULL,
+    CITY varchar(30) NULL,
+    STATECD varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    TELEPHONE varchar(20) NULL,
+    CHECKOUTSTATUS varchar(1) NULL,
+    CHECKOUTUSER varchar(10) NULL,
+    CHECKOUTDTTM datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    LASTCHECKOUTDTTM datetime NULL,
+    FOODDELIVERYSYSTEMCHECK varchar(1) NULL,
+    FOODDELIVERYSYSTEMVOUCHER varchar(1) NULL,
+    FOODDELIVERYSYSTEMDIRECTDIST varchar(1) NULL,
+    FOODDELIVERYSYSTEMEBT varchar(1) NULL,
+    COMPLETEDEBTCERTIFICATION varchar(1) NULL,
+    EMAILADDRESS varchar(100) NULL,
+    EMERGENCYBATCH varchar(1) NULL,
+    PRIMARY KEY (AGENCYID, SERVICESITEID)
+);
+
+-- STAFFTASK: Mapping/StaffTaskMapping.vb
+CREATE TABLE STAFFTASK (
+    USERID varchar(20) NOT NULL,
+    TASKDTTM datetime NOT NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    STAFFTASKTYPECD varchar(2) NULL,
+    COUNTTASKSPERFORMED int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (USERID, TASKDTTM)
+);
+
+-- STAFFTASKTYPE: Mapping/StaffTaskTypeMapping.vb
+CREATE TABLE STAFFTASKTYPE (
+    STAFFTASKTYPECD varchar(2) NOT NULL,
+    DESCRIPTION varchar(30) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STAFFTASKTYPECD)
+);
+
+-- STATEPROFILE: Mapping/StateProfileDetailMapping.vb, 046_WIC/src/WIC/Common/Mapping/StateProfileMapping.vb
+CREATE TABLE STATEPROFILE (
+    STATECD varchar(2) NOT NULL,
+    NAME varchar(20) NULL,
+    FEDSTATECD varchar(20) NULL,
+    STATELOCATION varchar(20) NULL,
+    CREATEUSERID varchar(10) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(10) NULL,
+    MODIFYDTTM datetime NULL,
+    DUALPARTSTATEAGENCYCD varchar(2) NULL,
+    STATEAGENCYNAME varchar(25) NULL,
+    PRIMARY KEY (STATECD)
+);
+
+-- SURVEY: Mapping/SurveyMapping.vb
+CREATE TABLE SURVEY (
+    SURVEYID int NOT NULL,
+    TITLE varchar(1000) NULL,
+    STARTDATE datetime NULL,
+    ENDDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SURVEYID)
+);
+
+-- SURVEYQUESTION: Mapping/SurveyQuestionMapping.vb
+CREATE TABLE SURVEYQUESTION (
+    SURVEYID int NOT NULL,
+    QUESTIONNBR int NOT NULL,
+    LANGUAGECD varchar(2) NOT NULL,
+    QUESTIONTEXT varchar(1000) NOT NULL,
+    MEMOONLYIND varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SURVEYID, QUESTIONNBR, LANGUAGECD, QUESTIONTEXT)
+);
+
+-- SurveyRespondent: Mapping/SurveyRespondentMapping.vb
+CREATE TABLE SurveyRespondent (
+    RESPONDENTID int NOT NULL,
+    SURVEYID int NOT NULL,
+    LANGUAGECD varchar(2) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (RESPONDENTID, SURVEYID)
+);
+
+-- SurveyResponse: Mapping/SurveyResponseMapping.vb
+CREATE TABLE SurveyResponse (
+    RESPONDENTID int NOT NULL,
+    SURVEYID int NOT NULL,
+    QUESTIONNBR int NOT NULL,
+    LANGUAGECD varchar(2) NOT NULL,
+    ANSWERCD varchar(2) NULL,
+    MEMOTEXT varchar(4000) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (RESPONDENTID, SURVEYID, QUESTIONNBR, LANGUAGECD)
+);
+
+-- V_COUNTYCITYBYZIP (a view in the product; a table here): Mapping/CountyCityByZipMapping.vb
+CREATE TABLE V_COUNTYCITYBYZIP (
+    COUNTYCITYZIPID int NOT NULL,
+    COUNTYCD varchar(3) NULL,
+    COUNTYNAME varchar(30) NULL,
+    LOCALMUNICIPALITYID varchar(9) NULL,
+    CITYNAME varchar(30) NULL,
+    ZIPCODE varchar(9) NOT NULL,
+    STATECD varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    CITYNAMECOUNTYNAME varchar(60) NULL,
+    COUNTYNAMECITYNAME varchar(60) NULL,
+    PRIMARY KEY (COUNTYCITYZIPID, ZIPCODE)
+);
+
+-- V_OUTREACHAGENCY (a view in the product; a table here): Mapping/OutreachAgencyListItemMapping.vb
+CREATE TABLE V_OUTREACHAGENCY (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    COUNTYCODE varchar(3) NULL,
+    COUNTYNAME varchar(3) NULL,
+    ORGANIZATIONNAME varchar(80) NULL,
+    CONTACTNAME varchar(50) NULL,
+    ADDRESS1 varchar(50) NULL,
+    ADDRESS2 varchar(50) NULL,
+    CITY varchar(30) NULL,
+    STATECODE varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    TELEPHONE1 varchar(10) NULL,
+    TELEPHONE2 varchar(10) NULL,
+    CREATEUSERID varchar(20) NULL
+);
+
+-- V_QUESTIONAIRE_SUMMARY (a view in the product; a table here): Mapping/QuestionnaireAnswersListItemMapping.vb
+CREATE TABLE V_QUESTIONAIRE_SUMMARY (
+    QUESTIONNBR int NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    YCOUNT int NULL,
+    NCOUNT int NULL,
+    UCOUNT int NULL,
+    NORESPONSE int NULL,
+    CREATEDATE datetime NULL
+);
+
+-- V_QUESTIONAIRE_SUMMARY_AGENCYWISE (a view in the product; a table here): Mapping/QuestionnaireAnswersAgencyListItemMapping.vb
+CREATE TABLE V_QUESTIONAIRE_SUMMARY_AGENCYWISE (
+    QUESTIONNBR int NULL,
+    AGENCYID varchar(3) NULL,
+    QUESTION varchar(1000) NULL,
+    YCOUNT int NULL,
+    NCOUNT int NULL,
+    UCOUNT int NULL,
+    NORESPONSE int NULL,
+    CREATEDATE datetime NULL,
+    AGENCYNAME varchar(50) NULL
+);
+
+-- V_QUESTIONAIRE_SUMMARY_STATEWISE (a view in the product; a table here): Mapping/QuestionnaireAnswersStateListItemMapping.vb
+CREATE TABLE V_QUESTIONAIRE_SUMMARY_STATEWISE (
+    QUESTIONNBR int NULL,
+    QUESTION varchar(1000) NULL,
+    YCOUNT int NULL,
+    NCOUNT int NULL,
+    UCOUNT int NULL,
+    NORESPONSE int NULL,
+    CREATEDATE datetime NULL
+);
+
+-- V_RESPONSE_RATE (a view in the product; a table here): Mapping/ResponseRateListItemMapping.vb
+CREATE TABLE V_RESPONSE_RATE (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    ENGLISHCOUNT int NULL,
+    SPANISHCOUNT int NULL
+);
+
+-- V_STAFFMEMBER (a view in the product; a table here): Mapping/StaffMemberMapping.vb
+CREATE TABLE V_STAFFMEMBER (
+    USERID varchar(20) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    NAME varchar(101) NULL
+);
+
+-- V_SURVEY_COMMENTS (a view in the product; a table here): Mapping/SurveyCommentListItemMapping.vb
+CREATE TABLE V_SURVEY_COMMENTS (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    MEMOTEXT varchar(4000) NULL
+);
+
+-- V_SURVEY_RESULTS (a view in the product; a table here): Mapping/SurveyResultsListItemMapping.vb
+CREATE TABLE V_SURVEY_RESULTS (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    QUESTIONNBR int NULL,
+    QUESTION varchar(1000) NULL,
+    ANSWERCD varchar(2) NULL,
+    RESPONDENTID int NULL,
+    MEMOTEXT varchar(4000) NULL,
+    LANGUAGECD varchar(2) NULL,
+    CREATEDATE datetime NULL,
+    AGENCYNAME varchar(50) NULL,
+    SERVICESITENAME varchar(50) NULL
+);
+
+-- ======== 027_WICCharting
+
+-- BMI: Mapping/BmiAgeMapping.vb
+CREATE TABLE BMI (
+    Sex int NULL,
+    Agemos float NULL,
+    L float NULL,
+    S float NULL,
+    M float NULL,
+    C3 float NULL,
+    C5 float NULL,
+    C10 float NULL,
+    C25 float NULL,
+    C50 float NULL,
+    C75 float NULL,
+    C85 float NULL,
+    C90 float NULL,
+    C95 float NULL,
+    C97 float NULL
+);
+
+-- HtAge: Mapping/HtAgeMapping.vb
+CREATE TABLE HtAge (
+    Sex int NULL,
+    Agemos float NULL,
+    L float NULL,
+    S float NULL,
+    M float NULL
+);
+
+-- LgthAge: Mapping/LgthAgeMapping.vb
+CREATE TABLE LgthAge (
+    Sex int NULL,
+    Agemos float NULL,
+    L float NULL,
+    S float NULL,
+    M float NULL
+);
+
+-- PrematureLengthWeightAge: Mapping/PrematureLengthWeightAgeMapping.vb
+CREATE TABLE PrematureLengthWeightAge (
+    Type int NULL,
+    AgeMonths int NULL,
+    WeeksGestation int NULL,
+    Mean float NULL,
+    StdDevPlus2 float NULL,
+    StdDevMinus2 float NULL
+);
+
+-- PrenatalWeightGain: Mapping/PrenatalWeightGainMapping.vb
+CREATE TABLE PrenatalWeightGain (
+    Type int NULL,
+    WeeksGestation int NULL,
+    High float NULL,
+    Avg float NULL,
+    Low float NULL
+);
+
+-- V_LENGTHWEIGHTAGE (a view in the product; a table here): Mapping/LengthWeightAgeMapping.vb
+CREATE TABLE V_LENGTHWEIGHTAGE (
+    Type int NULL,
+    AgeMonths float NULL,
+    WeeksGestation int NULL,
+    Percentile3 float NULL,
+    Percentile5 float NULL,
+    Percentile10 float NULL,
+    Percentile25 float NULL,
+    Percentile50 float NULL,
+    Percentile75 float NULL,
+    Percentile85 float NULL,
+    Percentile90 float NULL,
+    Percentile95 float NULL,
+    Percentile97 float NULL
+);
+
+-- V_WEIGHTLENGTH (a view in the product; a table here): Mapping/WeightLengthMapping.vb
+CREATE TABLE V_WEIGHTLENGTH (
+    Type int NULL,
+    LengthInches float NULL,
+    GridIndex int NULL,
+    Percentile3 float NULL,
+    Percentile5 float NULL,
+    Percentile10 float NULL,
+    Percentile25 float NULL,
+    Percentile50 float NULL,
+    Percentile75 float NULL,
+    Percentile85 float NULL,
+    Percentile90 float NULL,
+    Percentile95 float NULL,
+    Percentile97 float NULL
+);
+
+-- V_WHOWEIGHTLENGTH (a view in the product; a table here): Mapping/WHOWeightLengthMapping.vb
+CREATE TABLE V_WHOWEIGHTLENGTH (
+    Type int NULL,
+    LengthInches float NULL,
+    GridIndex int NULL,
+    Percentile2 float NULL,
+    Percentile5 float NULL,
+    Percentile10 float NULL,
+    Percentile25 float NULL,
+    Percentile50 float NULL,
+    Percentile75 float NULL,
+    Percentile85 float NULL,
+    Percentile90 float NULL,
+    Percentile95 float NULL,
+    Percentile98 float NULL
+);
+
+-- WHOLgthAge: Mapping/WHOLgthAgeMapping.vb
+CREATE TABLE WHOLgthAge (
+    Sex int NULL,
+    Agemos float NULL,
+    L float NULL,
+    S float NULL,
+    M float NULL,
+    C2 float NULL,
+    C5 float NULL,
+    C10 float NULL,
+    C25 float NULL,
+    C50 float NULL,
+    C75 float NULL,
+    C90 float NULL,
+    C95 float NULL,
+    C98 float NULL
+);
+
+-- WHOWtAge: Mapping/WHOWtAgeMapping.vb
+CREATE TABLE WHOWtAge (
+    Sex int NULL,
+    Agemos float NULL,
+    L float NULL,
+    S float NULL,
+    M float NULL,
+    C2 float NULL,
+    C5 float NULL,
+    C10 float NULL,
+    C25 float NULL,
+    C50 float NULL,
+    C75 float NULL,
+    C90 float NULL,
+    C95 float NULL,
+    C98 float NULL
+);
+
+-- WHOWtLength: Mapping/WHOWtLengthMapping.vb
+CREATE TABLE WHOWtLength (
+    Sex int NULL,
+    LengthCm float NULL,
+    L float NULL,
+    S float NULL,
+    M float NULL
+);
+
+-- WtAge: Mapping/WtAgeMapping.vb
+CREATE TABLE WtAge (
+    Sex int NULL,
+    Agemos float NULL,
+    L float NULL,
+    S float NULL,
+    M float NULL
+);
+
+-- WtHeight: Mapping/WeightLengthMapping.2.vb
+CREATE TABLE WtHeight (
+    Sex int NULL,
+    HeightCm float NULL,
+    L float NULL,
+    S float NULL,
+    M float NULL
+);
+
+-- WtLength: Mapping/WeightLengthMapping.2.vb
+CREATE TABLE WtLength (
+    Sex int NULL,
+    LengthCm float NULL,
+    L float NULL,
+    S float NULL,
+    M float NULL
+);
+
+-- ======== 032_RALRIVELVQSBusinessObjects
+
+-- VQSINVITATION: InvitationMapping.vb
+CREATE TABLE VQSINVITATION (
+    INVITATIONID int NOT NULL,
+    SURVEYINVITEEID int NULL,
+    INVITATIONTYPECD varchar(3) NULL,
+    EMAILSENTDTTM datetime NULL,
+    RESPONSEPERIOD int NULL,
+    PRIMARY KEY (INVITATIONID)
+);
+
+-- VQSQUESTION: QuestionMapping.vb
+CREATE TABLE VQSQUESTION (
+    SURVEYID int NOT NULL,
+    QUESTIONID int NOT NULL,
+    CAPTION varchar(100) NULL,
+    ISREQUIRED varchar(3) NULL,
+    RESPONSETYPE varchar(50) NULL,
+    RESPONSETAG varchar(255) NULL,
+    REGEX varchar(100) NULL,
+    MINVALUE varchar(25) NULL,
+    MAXVALUE varchar(25) NULL,
+    PRIMARY KEY (SURVEYID, QUESTIONID)
+);
+
+-- VqsReminderDue: RemindersDue.vb
+CREATE TABLE VqsReminderDue (
+    INVITEEEMAILADDR varchar(100) NULL,
+    DUEDATE datetime NULL,
+    SURVEYID int NULL,
+    REMINDERDAYS int NULL,
+    SURVEYRESPONSEID int NULL
+);
+
+-- VQSSURVEY: SurveyMapping.vb
+CREATE TABLE VQSSURVEY (
+    SURVEYID int NOT NULL,
+    VISIBILITY varchar(7) NULL,
+    CAPTION varchar(100) NULL,
+    CLIENTEMAILADDR varchar(100) NULL,
+    EXPIRATIONDATE datetime NULL,
+    PUBLISHEDDTTM datetime NULL,
+    DELETEIND varchar(1) NULL,
+    EXTERNALID varchar(12) NULL,
+    ARCHIVEPATH varchar(4000) NULL,
+    SURVEYTYPECD varchar(2) NULL,
+    PRIMARY KEY (SURVEYID)
+);
+
+-- VQSSURVEYINVITEE: SurveyInviteeMapping.vb
+CREATE TABLE VQSSURVEYINVITEE (
+    SURVEYINVITEEID int NOT NULL,
+    SURVEYID int NULL,
+    INVITEEEMAILADDR varchar(100) NULL,
+    INVITEENAME varchar(100) NULL,
+    SENDREMINDER varchar(3) NULL,
+    INVITEEID varchar(12) NULL,
+    DUEDATE datetime NULL,
+    REMINDERDAYS int NULL,
+    PRIMARY KEY (SURVEYINVITEEID)
+);
+
+-- VQSSURVEYRESPONSE: SurveyResponseMapping.vb
+CREATE TABLE VQSSURVEYRESPONSE (
+    SURVEYRESPONSEID int NOT NULL,
+    SURVEYID int NULL,
+    INVITEEEMAILADDR varchar(100) NULL,
+    STATUS varchar(1) NULL,
+    STARTEDDTTM datetime NULL,
+    COMPLETEDDTTM datetime NULL,
+    PRIMARY KEY (SURVEYRESPONSEID)
+);
+
+-- VQSSURVEYRESPONSEITEM: SurveyResponseItemMapping.vb
+CREATE TABLE VQSSURVEYRESPONSEITEM (
+    SURVEYRESPONSEITEMID int NOT NULL,
+    SURVEYRESPONSEID int NULL,
+    SURVEYID int NULL,
+    RESPONSETYPE varchar(50) NULL,
+    RESPONSETAG varchar(255) NULL,
+    RESPONSEVALUE varchar(50) NULL,
+    READONLYCD varchar(3) NULL,
+    PRIMARY KEY (SURVEYRESPONSEITEMID)
+);
+
+-- VQSUNDELIVEREDEMAIL: UndeliveredEmailMapping.vb
+CREATE TABLE VQSUNDELIVEREDEMAIL (
+    EMAILADDRESSID int NOT NULL,
+    EMAILADDRESS varchar(100) NULL,
+    CREATEDDTTM datetime NULL,
+    PRIMARY KEY (EMAILADDRESSID)
+);
+
+-- ======== 041_WICBatchProcess
+
+-- BANKEXCEPTIONS: Mapping/BankReconciliationItemMapping.vb, 050_WICFoodInstruments/src/Mapping/BANKEXCEPTIONMapping.vb
+CREATE TABLE BANKEXCEPTIONS (
+    ReportingPeriod varchar(6) NULL,
+    ProgramCode varchar(1) NULL,
+    PAIDTOTAL decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    LOGID int NOT NULL,
+    SERIALNO varchar(8) NULL,
+    PAIDDATE datetime NULL,
+    PAIDAMT decimal(18,2) NULL,
+    REJECTIONDATE datetime NULL,
+    REJECTIONCODE varchar(2) NULL,
+    PRESENTMENTAMT decimal(18,2) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    ERRORMSGID varchar(10) NULL,
+    PAIDIND varchar(1) NULL,
+    REAPPLYIND varchar(1) NULL,
+    BankFileName varchar(50) NULL,
+    ConsignmentMachineId varchar(50) NULL,
+    Active varchar(1) NULL,
+    PRIMARY KEY (LOGID)
+);
+
+-- COMMREQUEST: Mapping/CommRequestInfoMapping.vb, 056_WIC/src/WIC/Security/Mapping/CommRequestMapping.vb
+CREATE TABLE COMMREQUEST (
+    PROCESSNAME varchar(50) NOT NULL,
+    SYSTEMNAME varchar(50) NOT NULL,
+    SERVERNAME varchar(500) NULL,
+    COMMUSERID varchar(50) NULL,
+    COMMPASSWORD varchar(50) NULL,
+    RECEIVEFROMDIRECTORY varchar(50) NULL,
+    SENDTODIRECTORY varchar(75) NULL,
+    OUTBOUNDFOLDER varchar(75) NULL,
+    OUTBOUNDERRORFOLDER varchar(75) NULL,
+    OUTBOUNDPOSTFOLDER varchar(75) NULL,
+    INBOUNDFOLDER varchar(75) NULL,
+    INBOUNDPOSTFOLDER varchar(75) NULL,
+    LOGFILENAME varchar(75) NULL,
+    SENDEMAIL varchar(1) NULL,
+    SENDFILEMASK varchar(20) NULL,
+    RECEIVEFILEMASK varchar(20) NULL,
+    DestinationURL varchar(250) NULL,
+    FROMEMAILADDRESS varchar(100) NULL,
+    PRIMARY KEY (PROCESSNAME, SYSTEMNAME)
+);
+
+-- ConflictControl: Mapping/ConflictControlItemMapping.vb
+CREATE TABLE ConflictControl (
+    ProcessId1 varchar(256) NOT NULL,
+    ProcessId2 varchar(256) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ProcessId1, ProcessId2)
+);
+
+-- CurrentlyExecuting: Mapping/CurrentlyExecutingMapping.vb
+CREATE TABLE CurrentlyExecuting (
+    ProcessId varchar(256) NOT NULL,
+    EXECDTTM datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ProcessId)
+);
+
+-- MonthEndRestart: Mapping/MonthEndRestartMapping.vb
+CREATE TABLE MonthEndRestart (
+    ACKNOWLEDGERESTART varchar(7) NULL,
+    PROCESSNAME varchar(75) NULL,
+    REQUIREDPROCESS varchar(1) NULL,
+    PROCESSMONTHENDCCYYMM varchar(6) NULL,
+    INITIATEUSERID varchar(10) NULL,
+    INITIATEDTTM datetime NULL,
+    PROCESSDTTM datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL
+);
+
+-- ScheduledJobControl: Mapping/ScheduledJobControlMapping.vb
+CREATE TABLE ScheduledJobControl (
+    PROCESSID varchar(256) NOT NULL,
+    PROCESSNAME varchar(256) NULL,
+    SCHEDULED varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PROCESSID)
+);
+
+-- SCHEDULEDJOBLOG: Mapping/BatchProcessLogMessageMapping.vb
+CREATE TABLE SCHEDULEDJOBLOG (
+    LOGID int NOT NULL,
+    PROCESSID varchar(256) NULL,
+    LOGDTTM datetime NULL,
+    LOGTEXT varchar(1000) NULL,
+    PRIMARY KEY (LOGID)
+);
+
+-- SCHEDULEDJOBSTATUS: Mapping/ScheduledJobStatusMapping.vb
+CREATE TABLE SCHEDULEDJOBSTATUS (
+    PROCESSID varchar(256) NOT NULL,
+    STARTDTTM datetime NULL,
+    ENDDTTM datetime NULL,
+    STATUSCD varchar(1) NULL,
+    PROCESSEDCD varchar(1) NULL,
+    PRIMARY KEY (PROCESSID)
+);
+
+-- STATUSHISTORY: Mapping/StatusHistoryMapping.vb, 059_WICVendor/src/Mapping/StatusHistoryMapping.vb
+CREATE TABLE STATUSHISTORY (
+    STATUSHISTORYID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    STATUS varchar(1) NULL,
+    DATEOFCHANGE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATUSHISTORYID)
+);
+
+-- SYSTEMINFORMATION: Mapping/SystemInfoMapping.vb
+CREATE TABLE SYSTEMINFORMATION (
+    MACHINEID varchar(100) NOT NULL,
+    SERVICESITEDBVERSION varchar(8) NULL,
+    SYSTEMADMINVERSION varchar(8) NULL,
+    QUEUEMANAGERVERSION varchar(8) NULL,
+    REFERENCEDBVERSION varchar(8) NULL,
+    STATEWIDEDBVERSION varchar(8) NULL,
+    SERVICESITEID varchar(3) NULL,
+    VENDORDBVERSION varchar(6) NULL,
+    EODLASTRUNDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MACHINEID)
+);
+
+-- ======== 042_WICBreastfeeding
+
+-- BFCONTACTTOPIC: Mapping/Common.vb
+CREATE TABLE BFCONTACTTOPIC (
+    BFCONTACTTOPICID int NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (BFCONTACTTOPICID)
+);
+
+-- BFCOUNSELOR: Mapping/Common.vb
+CREATE TABLE BFCOUNSELOR (
+    BFCOUNSELORID int NOT NULL,
+    LASTNAME varchar(25) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    USERID varchar(20) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (BFCOUNSELORID)
+);
+
+-- BFCOUNSELORCONTACT: Mapping/Common.vb
+CREATE TABLE BFCOUNSELORCONTACT (
+    BFCOUNSELORCONTACTID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    CONTACTDATE datetime NULL,
+    BFCOUNSELORID int NULL,
+    WICSTATUS varchar(1) NULL,
+    REFERRED varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    ContactType varchar(10) NULL,
+    PRIMARY KEY (BFCOUNSELORCONTACTID)
+);
+
+-- BFCOUNSELORCONTACTTOPIC: Mapping/Common.vb
+CREATE TABLE BFCOUNSELORCONTACTTOPIC (
+    BFCOUNSELORCONTACTID int NOT NULL,
+    BFCONTACTTOPICID int NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (BFCOUNSELORCONTACTID, BFCONTACTTOPICID)
+);
+
+-- PeerCounselorReferral: Mapping/PeerCounselorBFContactMapping.vb, Mapping/PeerCounselorPrenatalContactMapping.vb, 055_WICParticipant/src/Mapping/PeerCounselorReferralMapping.vb
+CREATE TABLE PeerCounselorReferral (
+    AgencyID varchar(8) NULL,
+    AgencyName varchar(8) NULL,
+    ClinicID varchar(8) NULL,
+    ClinicName varchar(8) NULL,
+    CounselorID varchar(10) NULL,
+    CounselorName varchar(50) NULL,
+    StateWICID varchar(10) NOT NULL,
+    ParticipantName varchar(50) NULL,
+    ActualDeliveryDate varchar(10) NULL,
+    Has311RiskFactor varchar(1) NULL,
+    Contacts1stPeriod int NULL,
+    Contacts2ndPeriod int NULL,
+    Contacts3rdPeriod int NULL,
+    Contacts4thPeriod int NULL,
+    ContactTopic varchar(50) NULL,
+    Address varchar(50) NULL,
+    City varchar(30) NULL,
+    StateAbbrev varchar(2) NULL,
+    ZIPCode varchar(10) NULL,
+    CityStZIP varchar(10) NULL,
+    Telephone varchar(15) NULL,
+    ReferralDate varchar(10) NOT NULL,
+    ReferralReason varchar(135) NULL,
+    ExpectedDelivDate varchar(10) NULL,
+    NextCheckSetAvail varchar(10) NULL,
+    CERTSTARTDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (StateWICID, ReferralDate)
+);
+
+-- V_BFContactTopics (a view in the product; a table here): Mapping/Common.vb
+CREATE TABLE V_BFContactTopics (
+    BFCOUNSELORID int NULL,
+    BFCOUNSELORCONTACTID int NULL,
+    CounselorName varchar(50) NULL,
+    REFERRED varchar(1) NULL,
+    STATEWICID varchar(8) NULL,
+    CONTACTDATE datetime NULL,
+    CREATEDTTM datetime NULL,
+    ContactType varchar(10) NULL
+);
+
+-- V_BFCounselorContacts (a view in the product; a table here): Mapping/ContactTopicListItemMapping.vb
+CREATE TABLE V_BFCounselorContacts (
+    STATEWICID varchar(8) NULL,
+    ContactDate datetime NULL,
+    BFCounselorID int NULL,
+    BFCONTACTTOPICID int NULL,
+    DESCRIPTION varchar(50) NULL,
+    BFCOUNSELORCONTACTID int NULL
+);
+
+-- V_BFCOUNSELOR_CONTACT_REFERRALS (a view in the product; a table here): Mapping/Common.vb
+CREATE TABLE V_BFCOUNSELOR_CONTACT_REFERRALS (
+    STATEWICID varchar(8) NULL,
+    PARTICIPANTNAME varchar(50) NULL,
+    ACTDELIVDATE datetime NULL,
+    REFERRED varchar(1) NULL,
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    COUNSELORNAME varchar(48) NULL,
+    CONTACTDATE datetime NULL,
+    BFCOUNSELORID int NULL
+);
+
+-- V_Inventory_Issued (a view in the product; a table here): Mapping/BreastpumpIssueToBFCounselorsListItemMapping.vb, Mapping/Common.vb
+CREATE TABLE V_Inventory_Issued (
+    SerialNbr varchar(20) NULL,
+    ReturnedDate datetime NULL,
+    ReturnedReason varchar(135) NULL,
+    IssuedDate datetime NULL,
+    CustomerId int NULL,
+    BFCounselorFirstName varchar(20) NULL,
+    BFCounselorLastName varchar(25) NULL,
+    BFCounselorMI varchar(1) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    Class varchar(2) NULL,
+    SubClass varchar(2) NULL,
+    ManufacturerName varchar(30) NULL,
+    Brand varchar(30) NULL,
+    BrandType varchar(30) NULL,
+    ManufacturerBrandTypeId int NULL,
+    Quantity int NULL,
+    SubClassUse varchar(1) NULL,
+    SubClassType varchar(1) NULL,
+    ActDelivDate datetime NULL,
+    HouseholdAddress varchar(50) NULL,
+    HouseholdCity varchar(30) NULL,
+    HouseholdState varchar(2) NULL,
+    HouseholdZip varchar(9) NULL,
+    Telephone varchar(10) NULL,
+    StateWicId varchar(8) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    NonWicWomanID int NULL
+);
+
+-- V_INVENTORY_ISSUED_NON_TRACKED_ITEMS (a view in the product; a table here): Mapping/Common.vb
+CREATE TABLE V_INVENTORY_ISSUED_NON_TRACKED_ITEMS (
+    StateWicId varchar(8) NULL,
+    IssuedDate datetime NULL,
+    CustomerId int NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    Class varchar(2) NULL,
+    SubClass varchar(2) NULL,
+    ManufacturerName varchar(30) NULL,
+    Brand varchar(30) NULL,
+    BrandType varchar(30) NULL,
+    ManufacturerBrandTypeId int NULL,
+    SubClassUse varchar(1) NULL,
+    SubClassType varchar(1) NULL,
+    Quantity int NULL
+);
+
+-- V_INVENTORY_RETURNED_TO_MANUFACTURER (a view in the product; a table here): Mapping/BreastpumpReturnedToManufacturerListItemMapping.vb
+CREATE TABLE V_INVENTORY_RETURNED_TO_MANUFACTURER (
+    RETURNEDTOMANUFACTURERDATE datetime NULL,
+    ReturnedReason varchar(135) NULL,
+    Notes varchar(400) NULL,
+    StateWicId varchar(8) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    Class varchar(2) NULL,
+    SubClass varchar(2) NULL,
+    ManufacturerName varchar(30) NULL,
+    Brand varchar(30) NULL,
+    BrandType varchar(30) NULL,
+    ManufacturerBrandTypeId int NULL,
+    SubClassUse varchar(1) NULL,
+    SubClassType varchar(1) NULL,
+    SubClassUseDescription varchar(135) NULL,
+    SubClassTypeDescription varchar(135) NULL
+);
+
+-- V_SO_BREASTPUMPS_LOANED_LOCATIONS (a view in the product; a table here): Mapping/BreastpumpLoanedLocationMapping.vb
+CREATE TABLE V_SO_BREASTPUMPS_LOANED_LOCATIONS (
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    Servicesiteid varchar(3) NULL,
+    LoanedDate datetime NULL,
+    Name varchar(80) NULL,
+    PumpId varchar(20) NULL,
+    Class varchar(2) NULL,
+    SubClass varchar(2) NULL,
+    ManufacturerName varchar(30) NULL,
+    Brand varchar(30) NULL,
+    BrandType varchar(30) NULL,
+    SubClassUse varchar(1) NULL,
+    ServiceSiteName varchar(50) NULL,
+    SubClassType varchar(1) NULL
+);
+
+-- ======== 043_WIC
+
+-- APPOINTMENT: WIC/Calendar/Mapping/AppointmentMapping.vb
+CREATE TABLE APPOINTMENT (
+    APPOINTMENTID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    APPOINTMENTDATE datetime NULL,
+    APPOINTMENTTIME varchar(4) NULL,
+    APPOINTMENTTYPEID int NULL,
+    APPOINTMENTRESOURCEID int NULL,
+    STATEWICID varchar(8) NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    DURATION int NULL,
+    QUEUEDNOTICE varchar(1) NULL,
+    APPOINTMENTKEPT varchar(1) NULL,
+    MISSEDNOTICEPRODUCED varchar(1) NULL,
+    RESOURCECOLUMN int NULL,
+    CONFIRMED varchar(1) NULL,
+    ConfirmedDate datetime NULL,
+    ConfirmedComment varchar(500) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    FOLLOWUPDATE datetime NULL,
+    FOLLOWUPCOMPLETED varchar(1) NULL,
+    FOLLOWUPCOMMENT varchar(500) NULL,
+    Comments varchar(500) NULL,
+    PRIMARY KEY (APPOINTMENTID)
+);
+
+-- APPOINTMENTRESOURCE: WIC/Calendar/Mapping/AppointmentResourceMapping.vb
+CREATE TABLE APPOINTMENTRESOURCE (
+    APPOINTMENTRESOURCEID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    NAME varchar(50) NULL,
+    RESOURCELEVEL varchar(1) NULL,
+    APPOINTMENTSVIEWABLE varchar(1) NULL,
+    NODELETE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    ACTIVE varchar(1) NULL,
+    SortOrder int NULL,
+    PRIMARY KEY (APPOINTMENTRESOURCEID)
+);
+
+-- APPOINTMENTTYPE: WIC/Calendar/Mapping/AppointmentTypeMapping.vb
+CREATE TABLE APPOINTMENTTYPE (
+    APPOINTMENTTYPEID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    DESCRIPTION varchar(50) NULL,
+    SHORTDESCRIPTION varchar(10) NULL,
+    NODELETE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    APPOINTMENTREMINDERINTERVAL int NULL,
+    PRIMARY KEY (APPOINTMENTTYPEID)
+);
+
+-- BUSINESSDAY: WIC/Calendar/Mapping/BusinessDayMapping.vb
+CREATE TABLE BUSINESSDAY (
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    BUSINESSDATE datetime NOT NULL,
+    NOTETEXT varchar(4000) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYID, SERVICESITEID, BUSINESSDATE)
+);
+
+-- BUSINESSHOUR: WIC/Calendar/Mapping/BusinessHourMapping.vb
+CREATE TABLE BUSINESSHOUR (
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    BUSINESSDATE datetime NOT NULL,
+    STARTTIME varchar(4) NOT NULL,
+    ENDTIME varchar(4) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYID, SERVICESITEID, BUSINESSDATE, STARTTIME)
+);
+
+-- CLASSENROLLMENT: WIC/Calendar/Mapping/ClassEnrollmentMapping.vb
+CREATE TABLE CLASSENROLLMENT (
+    ENROLLMENTID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    CLASSSCHEDULEID int NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    QUEUEDNOTICE varchar(1) NULL,
+    ENROLLMENTKEPT varchar(1) NULL,
+    MISSEDNOTICEPRODUCED varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    FOLLOWUPDATE datetime NULL,
+    FOLLOWUPCOMMENTS varchar(500) NULL,
+    FOLLOWUPCOMPLETED varchar(1) NULL,
+    ConfirmedDate datetime NULL,
+    ConfirmedComment varchar(500) NULL,
+    Confirmed varchar(1) NULL,
+    PRIMARY KEY (ENROLLMENTID)
+);
+
+-- CLASSSCHEDULE: WIC/Calendar/Mapping/ClassScheduleMapping.vb
+CREATE TABLE CLASSSCHEDULE (
+    CLASSSCHEDULEID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    APPOINTMENTRESOURCEID int NULL,
+    CLASSTYPEID int NULL,
+    CLASSDATE datetime NULL,
+    CLASSTIME varchar(4) NULL,
+    DURATION int NULL,
+    LANGUAGE varchar(1) NULL,
+    SEATAVAILABLE int NULL,
+    SEATSFILLED int NULL,
+    RESOURCECOLUMN int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CLASSSCHEDULEID)
+);
+
+-- DEFAULTDURATION: WIC/Calendar/Mapping/DefaultDurationMapping.vb
+CREATE TABLE DEFAULTDURATION (
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    APPOINTMENTTYPEID int NOT NULL,
+    DEFAULTDURATION int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYID, SERVICESITEID, APPOINTMENTTYPEID)
+);
+
+-- HOLIDAY: WIC/Calendar/Mapping/HolidayMapping.vb
+CREATE TABLE HOLIDAY (
+    AGENCYID varchar(3) NOT NULL,
+    HOLIDAYDATE datetime NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    PRIMARY KEY (AGENCYID, HOLIDAYDATE, SERVICESITEID)
+);
+
+-- RESOURCESCHEDULE: WIC/Calendar/Mapping/ResourceScheduleMapping.designer.vb
+CREATE TABLE RESOURCESCHEDULE (
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    APPOINTMENTRESOURCEID int NOT NULL,
+    AVAILABILITYDATE datetime NOT NULL,
+    STARTTIME varchar(4) NOT NULL,
+    ENDTIME varchar(4) NULL,
+    AVAILABILITYCOLUMNS int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYID, SERVICESITEID, APPOINTMENTRESOURCEID, AVAILABILITYDATE, STARTTIME)
+);
+
+-- V_ClassEnrollments (a view in the product; a table here): WIC/Calendar/Mapping/ClassEnrollmentListItemMapping.vb
+CREATE TABLE V_ClassEnrollments (
+    ClassScheduleId int NOT NULL,
+    LastName varchar(25) NULL,
+    FirstName varchar(20) NULL,
+    ClientName varchar(1) NULL,
+    StateWicId varchar(8) NOT NULL,
+    HouseholdId varchar(8) NULL,
+    WicCategory varchar(1) NULL,
+    Telephone1 varchar(10) NULL,
+    PRIMARY KEY (ClassScheduleId, StateWicId)
+);
+
+-- V_CLASSSCHEDULES (a view in the product; a table here): WIC/Calendar/Mapping/ClassScheduleListItemMapping.vb
+CREATE TABLE V_CLASSSCHEDULES (
+    ClassScheduleId int NULL,
+    EnrollmentID int NULL,
+    AgencyID varchar(3) NULL,
+    ServiceSiteID varchar(3) NULL,
+    HouseholdId varchar(8) NULL,
+    MemberName varchar(25) NULL,
+    ClassDate datetime NULL,
+    ClassTime varchar(4) NULL,
+    Topic varchar(50) NULL,
+    Resource varchar(50) NULL,
+    Language varchar(135) NULL,
+    DURATION int NULL,
+    SEATAVAILABLE int NULL,
+    SEATSFILLED int NULL,
+    APPOINTMENTRESOURCEID int NULL,
+    CLASSTYPEID int NULL,
+    STATEWICID varchar(3) NULL,
+    LanguagePreferred varchar(2) NULL
+);
+
+-- V_CLASS_ATTENDANCE (a view in the product; a table here): WIC/Calendar/Mapping/ClassAttendanceListItemMapping.vb
+CREATE TABLE V_CLASS_ATTENDANCE (
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    ClassDate datetime NULL,
+    ClassTime varchar(4) NULL,
+    ClassTypeId int NULL,
+    Topic varchar(50) NULL,
+    AppointmentResourceId int NULL,
+    ResourceName varchar(50) NULL,
+    StateWicId varchar(8) NULL,
+    MemberName varchar(50) NULL,
+    EnrollmentKept varchar(1) NULL
+);
+
+-- V_CLASS_ENROLLMENTS_REPORT (a view in the product; a table here): WIC/Calendar/Mapping/ClassEnrollmentReportListItemMapping.vb
+CREATE TABLE V_CLASS_ENROLLMENTS_REPORT (
+    GranteeId varchar(11) NULL,
+    GranteeName varchar(50) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    ClassScheduleId int NULL,
+    ClassDate datetime NULL,
+    ClassTime varchar(4) NULL,
+    ClassDuration int NULL,
+    ClassResource varchar(50) NULL,
+    ClassTopic varchar(50) NULL,
+    ClassLanguage varchar(135) NULL,
+    HouseHoldId varchar(8) NULL,
+    StateWicId varchar(8) NULL,
+    LastName varchar(25) NULL,
+    FirstName varchar(20) NULL,
+    MiddleName varchar(1) NULL,
+    WicStatus varchar(1) NULL,
+    Telephone1 varchar(10) NULL,
+    Telephone2 varchar(10) NULL,
+    ClassStart datetime NULL,
+    ClassEnd datetime NULL
+);
+
+-- V_CLINIC_DETAIL_CALENDAR (a view in the product; a table here): WIC/Calendar/Mapping/ClinicDetailCalendarListItemMapping.vb
+CREATE TABLE V_CLINIC_DETAIL_CALENDAR (
+    RECID varchar(1) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    CLASSDATE datetime NULL,
+    CLASSYRMTH varchar(6) NULL,
+    STARTTIME varchar(4) NULL,
+    ENDTIME varchar(4) NULL,
+    CLASSTYPEID int NULL,
+    TOPIC varchar(50) NULL,
+    AgencyName varchar(50) NULL,
+    ClinicName varchar(50) NULL
+);
+
+-- V_GROUPCLASS_CALENDAR (a view in the product; a table here): WIC/Calendar/Mapping/GroupClassCalendarListItemMapping.vb
+CREATE TABLE V_GROUPCLASS_CALENDAR (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    AGENCYNAME varchar(56) NULL,
+    SERVICESITENAME varchar(56) NULL,
+    CLASSDATE datetime NULL,
+    CLASSTIME varchar(4) NULL,
+    RESOURCENAME varchar(50) NULL,
+    TOPIC varchar(50) NULL
+);
+
+-- V_GROUPCLASS_ROSTER (a view in the product; a table here): WIC/Calendar/Mapping/GroupClassRosterListItemMapping.vb
+CREATE TABLE V_GROUPCLASS_ROSTER (
+    ClassScheduleId int NULL,
+    AgencyID varchar(3) NULL,
+    ServiceSiteID varchar(3) NULL,
+    ClassDate datetime NULL,
+    ClassTime varchar(4) NULL,
+    Topic varchar(50) NULL,
+    Resource varchar(50) NULL,
+    Language varchar(135) NULL,
+    DURATION int NULL,
+    SEATAVAILABLE int NULL,
+    SEATSFILLED int NULL
+);
+
+-- V_INITIAL_CERTIFICATION_PROCESSING_STANDARDS (a view in the product; a table here): WIC/Calendar/Mapping/MissedAppointmentListItemMapping.designer.vb
+CREATE TABLE V_INITIAL_CERTIFICATION_PROCESSING_STANDARDS (
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ClinicId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    StateWicId varchar(8) NULL,
+    MemberName varchar(25) NULL,
+    WicStatus varchar(1) NULL,
+    RequestedDate datetime NULL,
+    ScheduleDate datetime NULL,
+    Followupdate datetime NULL,
+    Days int NULL,
+    PrescreeningComments varchar(200) NULL,
+    AppointmentComments varchar(500) NULL,
+    FollowupComments varchar(500) NULL,
+    AppointmentKept varchar(1) NULL,
+    Telephone1 varchar(10) NULL
+);
+
+-- V_KEPT_VS_MISSED_APPOINTMENT (a view in the product; a table here): WIC/Calendar/Mapping/KeptVsMissedAppointmentsListItemMapping.vb
+CREATE TABLE V_KEPT_VS_MISSED_APPOINTMENT (
+    AgencyId varchar(3) NULL,
+    ClinicId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    AppointmentDate datetime NULL,
+    AppointmentTypeId int NULL,
+    AppointmentDescription varchar(50) NULL,
+    AppointmentKept int NULL,
+    AppointmentMissed int NULL,
+    ConfirmedAppointmentKept int NULL,
+    ConfirmedAppointmentMissed int NULL
+);
+
+-- V_MASTER_CALENDAR (a view in the product; a table here): WIC/Calendar/Mapping/MasterCalendarListItemMapping.vb
+CREATE TABLE V_MASTER_CALENDAR (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    DATE datetime NULL,
+    DAYDESCRIPTION varchar(50) NULL,
+    AgencyName varchar(50) NULL,
+    ClinicName varchar(50) NULL
+);
+
+-- V_MissedAppointments (a view in the product; a table here): WIC/Calendar/Mapping/MissedappointmentsMapping.designer.vb
+CREATE TABLE V_MissedAppointments (
+    AppointmentId int NULL,
+    AppointmentDate datetime NULL,
+    StateWicID varchar(8) NULL,
+    HouseholdId varchar(8) NULL,
+    AppointmentTypeID int NULL,
+    AppointmentType varchar(50) NULL,
+    GroupTopic varchar(50) NULL,
+    MemberName varchar(25) NULL,
+    WicCategory varchar(1) NULL,
+    WicStatus varchar(20) NULL,
+    MailAddress varchar(50) NULL,
+    MailCity varchar(30) NULL,
+    Telephone1 varchar(10) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ClinicId varchar(3) NULL,
+    ClinicName varchar(50) NULL,
+    LANGUAGEPREFERENCE varchar(2) NULL,
+    FOLLOWUPDATE datetime NULL,
+    Followupcomments varchar(500) NULL,
+    FOLLOWUPCOMPLETED varchar(1) NULL,
+    MailState varchar(30) NULL,
+    MailZip varchar(30) NULL
+);
+
+-- V_NOSHOW_APPOINTMENTS (a view in the product; a table here): WIC/Calendar/Mapping/NoShowAppointmentListItemMapping.designer.vb
+CREATE TABLE V_NOSHOW_APPOINTMENTS (
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ClinicName varchar(50) NULL,
+    AppointmentDate datetime NULL,
+    TimeSliceId int NULL,
+    ShortTime varchar(5) NULL,
+    LongTimeStart int NULL,
+    LongTimeEnd int NULL,
+    TotalAppointments int NULL,
+    AppointmentsKept int NULL,
+    AppointmentsMissed int NULL
+);
+
+-- V_Schedules (a view in the product; a table here): WIC/Calendar/Mapping/AppointmentListItemMapping.vb, WIC/Calendar/Mapping/HouseholdScheduleListItemMapping.vb, WIC/Calendar/Mapping/ParticipantScheduleListItemMapping.designer.vb, WIC/Calendar/Mapping/ScheduleListItemMapping.designer.vb
+CREATE TABLE V_Schedules (
+    AgencyId varchar(3) NULL,
+    Id int NULL,
+    ScheduleDate datetime NULL,
+    ScheduleTime varchar(4) NULL,
+    TypeId int NULL,
+    TypeDescription varchar(50) NULL,
+    Duration int NULL,
+    AppointmentResourceId int NULL,
+    ResourceName varchar(50) NULL,
+    StateWicId varchar(8) NULL,
+    ClinicId varchar(3) NULL,
+    ClinicName varchar(50) NULL,
+    MemberName varchar(49) NULL,
+    WicStatusCode varchar(1) NULL,
+    WicStatus varchar(20) NULL,
+    Language varchar(135) NULL,
+    CreateDate datetime NULL,
+    FOLLOWUPDATE datetime NULL,
+    Followupcomments varchar(500) NULL,
+    HIGHRISK varchar(1) NULL,
+    QUEUEDNOTICE varchar(1) NULL,
+    MISSEDNOTICEPRODUCED varchar(1) NULL,
+    ScheduleKept varchar(1) NULL,
+    GroupTopic varchar(50) NULL,
+    HouseholdId varchar(8) NULL,
+    PrescreeningComments varchar(255) NULL,
+    LanguagePreferred varchar(2) NULL,
+    FirstName varchar(25) NULL,
+    LastName varchar(25) NULL,
+    CONFIRMED varchar(1) NULL,
+    ConfirmedDate datetime NULL,
+    ConfirmedComment varchar(500) NULL,
+    AppointmentReminderDate datetime NULL,
+    ClinicEmail varchar(100) NULL,
+    MemberEmail varchar(100) NULL,
+    MemberAddress varchar(50) NULL,
+    MemberCity varchar(30) NULL,
+    MemberState varchar(2) NULL,
+    MemberZip varchar(9) NULL,
+    ClinicAddress varchar(50) NULL,
+    ClinicCity varchar(30) NULL,
+    ClinicState varchar(2) NULL,
+    ClinicZip varchar(9) NULL,
+    ClinicPhone varchar(20) NULL,
+    AppointmentComments varchar(500) NULL,
+    MissedAppointmentNotice varchar(1) NULL,
+    ResourceColumn int NULL,
+    MiddleInitial varchar(25) NULL,
+    DateOfBirth datetime NULL,
+    Telephone varchar(10) NULL,
+    Type varchar(2) NULL,
+    Telephone1 varchar(10) NULL,
+    Comment1 varchar(30) NULL,
+    AuthRepFirstname varchar(25) NULL,
+    AuthRepMiddleInitial varchar(25) NULL,
+    AuthRepLastname varchar(25) NULL,
+    FormattedMemberName varchar(25) NULL,
+    AppointmentKept varchar(1) NULL
+);
+
+-- V_UpcomingAppointments (a view in the product; a table here): WIC/Calendar/Mapping/UpcomingAppointmentsMapping.vb
+CREATE TABLE V_UpcomingAppointments (
+    AgencyId varchar(3) NULL,
+    AppointmentDate datetime NULL,
+    Appointmenttime varchar(4) NULL,
+    AppointmentResourceId int NULL,
+    Resource varchar(50) NULL,
+    StateWicId varchar(8) NULL,
+    HouseholdId varchar(8) NULL,
+    ServiceSiteID varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    MemberName varchar(25) NULL,
+    HIGHRISK varchar(1) NULL,
+    InterpreterNeeded varchar(1) NULL,
+    Telephone1 varchar(10) NULL,
+    Disability varchar(1) NULL,
+    Description varchar(50) NULL
+);
+
+-- ======== 044_WICCaseloadMgmt
+
+-- AGENCYELIGIBLES: Mapping/AgencyEligiblesItemMapping.vb
+CREATE TABLE AGENCYELIGIBLES (
+    FISCALYEARID varchar(4) NOT NULL,
+    AGENCYID varchar(3) NOT NULL,
+    PREGNANTWOMEN int NULL,
+    POSTPARTUMWOMEN int NULL,
+    INFANTS int NULL,
+    CHILDREN int NULL,
+    PRIORITY1 int NULL,
+    PRIORITY2 int NULL,
+    PRIORITY3 int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FISCALYEARID, AGENCYID)
+);
+
+-- ASSIGNEDCASELOAD: Mapping/AssignedCaseLoadMapping.vb
+CREATE TABLE ASSIGNEDCASELOAD (
+    AGENCYID varchar(3) NOT NULL,
+    TOTALASSIGNEDCASELOAD int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYID)
+);
+
+-- ASSIGNEDCASELOADSS: Mapping/ClinicAssignedCaseLoadMapping.vb
+CREATE TABLE ASSIGNEDCASELOADSS (
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    TOTALASSIGNEDCASELOAD int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYID, SERVICESITEID)
+);
+
+-- CLINICELIGIBLES: Mapping/MapperEntities.vb
+CREATE TABLE CLINICELIGIBLES (
+    FISCALYEARID varchar(4) NOT NULL,
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    PREGNANTWOMEN int NULL,
+    POSTPARTUMWOMEN int NULL,
+    INFANTS int NULL,
+    CHILDREN int NULL,
+    PRIORITY1 int NULL,
+    PRIORITY2 int NULL,
+    PRIORITY3 int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FISCALYEARID, AGENCYID, SERVICESITEID)
+);
+
+-- COUNTYESTIMATED: Mapping/MapperEntities.vb
+CREATE TABLE COUNTYESTIMATED (
+    FISCALYEARID varchar(4) NOT NULL,
+    COUNTYCD varchar(3) NOT NULL,
+    BALANCEESTIMATEDELIGIBLES int NULL,
+    AFFIRMATIVEACTIONSCORE decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FISCALYEARID, COUNTYCD)
+);
+
+-- ELIGIBLEESTIMATE: Mapping/EligibleEstimateMapping.vb
+CREATE TABLE ELIGIBLEESTIMATE (
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    COUNTYCD varchar(3) NOT NULL,
+    ESTIMATEDATE varchar(6) NOT NULL,
+    CENSUSELIGIBLE int NULL,
+    STATEELIGIBLE int NULL,
+    OTHERTRIBEELIGIBLE int NULL,
+    STATEAGENCYELIGIBLE int NULL,
+    ESTIMATEDUNSERVEDELIGIBLES int NULL,
+    ESTIMATEDUNSERVEDPERCENT decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYID, SERVICESITEID, COUNTYCD, ESTIMATEDATE)
+);
+
+-- FISCALYEAR: Mapping/FISCALYEARItemMapping.vb, 049_WICFinancialManagement/src/Mapping/FiscalYearMapping.vb
+CREATE TABLE FISCALYEAR (
+    FISCALYEARID varchar(4) NOT NULL,
+    READYTOSEND varchar(1) NULL,
+    SENTDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FISCALYEARID)
+);
+
+-- LEGALMUNICIPALITYESTIMATED: Mapping/MunicipalityEstimatedItemMapping.vb
+CREATE TABLE LEGALMUNICIPALITYESTIMATED (
+    FISCALYEARID varchar(4) NOT NULL,
+    LEGALMUNICIPALITYID varchar(4) NOT NULL,
+    ESTIMATEDELIGIBLES int NULL,
+    AFFIRMATIVEACTIONSCORE decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FISCALYEARID, LEGALMUNICIPALITYID)
+);
+
+-- STATUSASSIGNEDCASELOAD: Mapping/StatusAssignedCaseLoadMapping.vb
+CREATE TABLE STATUSASSIGNEDCASELOAD (
+    AGENCYID varchar(3) NOT NULL,
+    WICSTATUS varchar(1) NOT NULL,
+    INFANTBREASTFED varchar(1) NULL,
+    ASSIGNEDCASELOAD int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYID, WICSTATUS)
+);
+
+-- STATUSASSIGNEDCASELOADSS: Mapping/MapperEntities.vb
+CREATE TABLE STATUSASSIGNEDCASELOADSS (
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    WICSTATUS varchar(1) NOT NULL,
+    INFANTBREASTFED varchar(1) NULL,
+    ASSIGNEDCASELOAD int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYID, SERVICESITEID, WICSTATUS)
+);
+
+-- V_AGENCY_WICSTATUS_BASE_CASELOAD (a view in the product; a table here): Mapping/AgencyCaseLoadListItemMapping.vb
+CREATE TABLE V_AGENCY_WICSTATUS_BASE_CASELOAD (
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    TotalAssignedCaseLoad int NULL,
+    PregnantCaseLoad int NULL,
+    ChildCaseLoad int NULL,
+    InfantCaseLoad int NULL,
+    NonBreastFeedingCaseLoad int NULL,
+    BreastFeedingCaseLoad int NULL
+);
+
+-- V_BF_CERTIFICATION_PERIODS (a view in the product; a table here): Mapping/BFCertificationPeriodsListItemMapping.vb
+CREATE TABLE V_BF_CERTIFICATION_PERIODS (
+    AgencyID varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    statecd varchar(2) NULL,
+    CertEffectiveDate datetime NULL,
+    ServiceSiteID varchar(3) NULL,
+    CountBF1stSixMonthsOnWIC int NULL,
+    CountBF1stSixMonthsNotOnWIC int NULL,
+    CountBF2ndSixMonthsOnWIC int NULL,
+    CountBF2ndSixMonthsNotOnWIC int NULL
+);
+
+-- V_BREASTFEEDING_STATISTICS (a view in the product; a table here): Mapping/SummaryStatisticsBreastfeedingListItemMapping.vb
+CREATE TABLE V_BREASTFEEDING_STATISTICS (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    AGE3RDMONTHEVERBFYES int NULL,
+    AGE3RDMONTHEVERBFNO int NULL,
+    AGE3RDMONTHEVERBFUN int NULL,
+    AGE3RDMONTHEVERBFINCOMP int NULL,
+    AGE3RDMONTHMOM3MONPARTEVERBFYES int NULL,
+    AGE3RDMONTHMOM3MONPARTEVERBFNO int NULL,
+    AGE3RDMONTHMOM3MONPARTEVERBFUN int NULL,
+    AGE3RDMONTHMOM3MONPARTEVERBFINCOMP int NULL,
+    AGE1YEAREVERBFCURBFYES int NULL,
+    AGE1YEAREVERBFCURBFNO int NULL,
+    AGE1YEAREVERBFCURBFUN int NULL,
+    AGE1YEAREVERBFCURBFINCOMP int NULL,
+    AGE1YEARMOM3MONPARTEVERBFCURBFYES int NULL,
+    AGE1YEARMOM3MONPARTEVERBFCURBFNO int NULL,
+    AGE1YEARMOM3MONPARTEVERBFCURBFUN int NULL,
+    AGE1YEARMOM3MONPARTEVERBFCURBFINCOMP int NULL,
+    AGE24MONTHSEVERBFYES int NULL,
+    AGE24MONTHSEVERBFNO int NULL,
+    AGE24MONTHSEVERBFUN int NULL,
+    AGE24MONTHSEVERBFINCOMP int NULL,
+    AGE24MONTHSMOM3MONPARTEVERBFYES int NULL,
+    AGE24MONTHSMOM3MONPARTEVERBFNO int NULL,
+    AGE24MONTHSMOM3MONPARTEVERBFUN int NULL,
+    AGE24MONTHSMOM3MONPARTEVERBFINCOMP int NULL,
+    AGE1DAY int NULL,
+    AGO8DRNRCG6TQLRBGK int NULL,
+    AGE2TO3DAYS int NULL,
+    AGN1QU8FHNFHUF2RDYPCFM int NULL,
+    AGE4TO7DAYS int NULL,
+    AGW0PT6NCBNKTI8SFXRBVN int NULL,
+    AGE2WEEKS int NULL,
+    AGC3RVFSSXWP8BQMZIXA int NULL,
+    AGE3WEEKS int NULL,
+    AGE8UUWHWUQU0RRSOSTO int NULL,
+    AGE4TO8WEEKS int NULL,
+    AGP4NL5KLRIXUOF0USANGHI int NULL,
+    AGE3MONTHS int NULL,
+    AGE3MONTHSMOM3MONPART int NULL,
+    AGE3MONTHSSTILLBF int NULL,
+    AGE3MONTHSSTILLBFMOM3MONPART int NULL,
+    INCOMPLETE int NULL,
+    INCOMPLETEMOM3MONPART int NULL,
+    Agl0eaNpwwoDeopXQQjhUHSmm int NULL,
+    Agi5gbVmlumXpdlDBIxaVPHh int NULL,
+    Agf1leAbfntNzxjISCkvUXIj int NULL,
+    Age3rdMonthEverBFCurBFInComp int NULL,
+    Aga8znTlwsaFlp6LiwZjcwSgzbUISnuZCQsf int NULL,
+    Agt9ivZktklZde7PzrKkasQwqoMXVddYDHw int NULL,
+    Agp2qvUzogsHjn2TyaQkfvNfliWFZoxEXCf int NULL,
+    Age3rdMonthMom3MonPartEverBFCurBFInComp int NULL
+);
+
+-- V_CASELOAD_ASSIGNED_COMP_ENROLLED (a view in the product; a table here): Mapping/CaseloadAssignedCompEnrolledListItemMapping.vb
+CREATE TABLE V_CASELOAD_ASSIGNED_COMP_ENROLLED (
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    ASSIGNEDCASELOAD int NULL,
+    ASSIGNEDCASELOADSTS int NULL,
+    WICSTATUS varchar(1) NULL,
+    WICSTATUSDESC varchar(8) NULL,
+    WICSUBSTATUS varchar(1) NULL,
+    WICSUBSTATUSDESC varchar(20) NULL,
+    POSTPARTSTATUS varchar(1) NULL,
+    POSTPARTSTATUSDESC varchar(17) NULL,
+    PRIORITYGROUP varchar(1) NULL,
+    PRIORITYGROUPDESC varchar(9) NULL,
+    PRIORITY int NULL,
+    PRIORITYDESC int NULL,
+    CLCOUNT int NULL,
+    PARTICIPATIONCYM decimal(18,2) NULL
+);
+
+-- V_CASELOAD_ASSIGNED_COMP_REPORTED (a view in the product; a table here): Mapping/CaseloadAssignedCompReportedListItemMapping.vb
+CREATE TABLE V_CASELOAD_ASSIGNED_COMP_REPORTED (
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    ASSIGNEDCASELOAD int NULL,
+    ASSIGNEDCASELOADSTS int NULL,
+    WICSTATUS varchar(1) NULL,
+    WICSTATUSDESC varchar(8) NULL,
+    WICSUBSTATUS varchar(1) NULL,
+    WICSUBSTATUSDESC varchar(20) NULL,
+    POSTPARTSTATUS varchar(1) NULL,
+    POSTPARTSTATUSDESC varchar(17) NULL,
+    PRIORITYGROUP varchar(1) NULL,
+    PRIORITYGROUPDESC varchar(9) NULL,
+    PRIORITY int NULL,
+    PRIORITYDESC int NULL,
+    CLCOUNT int NULL,
+    PARTICIPATIONCYM decimal(18,2) NULL
+);
+
+-- V_CLINIC_ACTIVITY (a view in the product; a table here): Mapping/ClinicActivityListItemMapping.vb
+CREATE TABLE V_CLINIC_ACTIVITY (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    FOODBENEFITCNT int NULL,
+    NEWCERTCNT int NULL,
+    SUBCERTCNT int NULL,
+    EDUCNT int NULL,
+    TERMCNT int NULL,
+    ACTUALPARTCNT int NULL,
+    TRANFERINCNT int NULL,
+    TRANFEROUTCNT int NULL,
+    CYM int NULL
+);
+
+-- V_CLINIC_WICSTATUS_BASE_CASELOAD (a view in the product; a table here): Mapping/ClinicCaseLoadListItemMapping.vb
+CREATE TABLE V_CLINIC_WICSTATUS_BASE_CASELOAD (
+    ServiceSiteId varchar(3) NULL,
+    TotalAssignedCaseLoad int NULL,
+    PregnantCaseLoad int NULL,
+    ChildCaseLoad int NULL,
+    InfantCaseLoad int NULL,
+    NonBreastFeedingCaseLoad int NULL,
+    BreastFeedingCaseLoad int NULL,
+    AgencyId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL
+);
+
+-- V_COMP_PRE_POST_NATAL_CERT (a view in the product; a table here): Mapping/MapperEntities.vb
+CREATE TABLE V_COMP_PRE_POST_NATAL_CERT (
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    StateCd varchar(2) NULL,
+    ServiceSiteId varchar(3) NULL,
+    CountNBFOnWIC int NULL,
+    CountNBFNotOnWIC int NULL,
+    CountBFOnWIC int NULL,
+    CountBFNotOnWIC int NULL,
+    CertEffectiveDate datetime NULL
+);
+
+-- V_DUAL_ENROLLMENT (a view in the product; a table here): Mapping/DualEnrollmentListItemMapping.vb
+CREATE TABLE V_DUAL_ENROLLMENT (
+    AGENCYID1 varchar(3) NULL,
+    AGENCYNAME1 varchar(50) NULL,
+    SERVICESITEID1 varchar(3) NULL,
+    STATEWICID1 varchar(8) NULL,
+    WICSTATUS1 varchar(1) NULL,
+    CERTSTARTDATE1 datetime NULL,
+    CERTEFFECTIVEDATE1 datetime NULL,
+    GENDER1 varchar(1) NULL,
+    DATEOFBIRTH1 datetime NULL,
+    LIVFSTR1 varchar(1) NULL,
+    WEIGHTPOUNDS1 int NULL,
+    WEIGHTOUNCES1 int NULL,
+    LASTNAME1 varchar(25) NULL,
+    FIRSTNAME1 varchar(20) NULL,
+    MIDDLEINITIAL1 varchar(1) NULL,
+    AUTHLASTNAME1 varchar(25) NULL,
+    AUTHFIRSTNAME1 varchar(20) NULL,
+    AUTHMIDINIT1 varchar(1) NULL,
+    ADDRESS1 varchar(50) NULL,
+    CITY1 varchar(30) NULL,
+    AGENCYID2 varchar(3) NULL,
+    SERVICESITEID2 varchar(3) NULL,
+    STATEWICID2 varchar(8) NULL,
+    WICSTATUS2 varchar(1) NULL,
+    CERTSTARTDATE2 datetime NULL,
+    CERTEFFECTIVEDATE2 datetime NULL,
+    GENDER2 varchar(1) NULL,
+    DATEOFBIRTH2 datetime NULL,
+    LIVFSTR2 varchar(1) NULL,
+    POUNDS2 int NULL,
+    OUNCES2 int NULL,
+    LASTNAME2 varchar(25) NULL,
+    FIRSTNAME2 varchar(20) NULL,
+    MIDDLEINITIAL2 varchar(1) NULL,
+    AUTHLASTNAME2 varchar(25) NULL,
+    AUTHFIRSTNAME2 varchar(20) NULL,
+    AUTHMIDINIT2 varchar(1) NULL,
+    ADDRESS2 varchar(50) NULL,
+    CITY2 varchar(30) NULL,
+    DUALENROLLPRINTCYM int NULL
+);
+
+-- V_DUAL_PARTICIPATION (a view in the product; a table here): Mapping/DualParticipationFileListItemMapping.vb
+CREATE TABLE V_DUAL_PARTICIPATION (
+    STATEWICID varchar(9) NULL,
+    LASTNAME varchar(25) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    DATEOFBIRTH datetime NULL,
+    MAILADDRESS varchar(50) NULL,
+    MAILCITY varchar(30) NULL,
+    MAILSTATE varchar(2) NULL,
+    CERTEFFECTIVEDATE datetime NULL,
+    CERTENDDATE datetime NULL,
+    CERTTERMDATE datetime NULL,
+    WICSTATUS varchar(1) NULL,
+    FIRSTUSEDATE datetime NULL,
+    LASTUSEDATE datetime NULL,
+    IssuedDate datetime NULL,
+    ParticipationDate varchar(6) NULL,
+    PaidDate datetime NULL
+);
+
+-- V_ENROLLED_VS_CASELOAD_ASSIGNED (a view in the product; a table here): Mapping/ActualEnrollmentVsCaseloadAssignedListItemMapping.vb
+CREATE TABLE V_ENROLLED_VS_CASELOAD_ASSIGNED (
+    COUNTY varchar(3) NULL,
+    COUNTYDESC varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    WICSTATUS varchar(1) NULL,
+    WICSTATUSDESC varchar(25) NULL,
+    MUNICIPALITY varchar(4) NULL,
+    MUNICIPALITYDESC varchar(35) NULL,
+    WICSTATUSOrder int NULL,
+    CASELOADASSIGNED int NULL,
+    ACTUALENROLLED int NULL,
+    PARTICIPATIONCYM int NULL
+);
+
+-- V_ENROLLMENT_CASES (a view in the product; a table here): Mapping/DualParticipationCasesListItemMapping.vb
+CREATE TABLE V_ENROLLMENT_CASES (
+    AGENCYID1 varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    PARTINVESTIGATIONCD1 varchar(2) NULL,
+    PARTINVESTIGATIONDT1 datetime NULL,
+    SERVICESITE1 varchar(3) NULL,
+    STATEWICID1 varchar(8) NULL,
+    WICSTATUS1 varchar(1) NULL,
+    PARTICIPATIONCYM1 int NULL,
+    CERTEFFECTIVEDATE1 datetime NULL,
+    PARTSTARTDATE1 datetime NULL,
+    GENDER1 varchar(1) NULL,
+    DATEOFBIRTH1 datetime NULL,
+    LIVFSTR1 varchar(1) NULL,
+    WEIGHTPOUNDS1 int NULL,
+    WEIGHTOUNCES1 int NULL,
+    LASTNAME1 varchar(25) NULL,
+    FIRSTNAME1 varchar(20) NULL,
+    MIDDLEINITIAL1 varchar(1) NULL,
+    AUTHLASTNAME1 varchar(25) NULL,
+    AUTHFIRSTNAME1 varchar(20) NULL,
+    MIDINITIAL1 varchar(1) NULL,
+    ADDRESS1 varchar(50) NULL,
+    CITY1 varchar(30) NULL,
+    AGENCYID2 varchar(3) NULL,
+    PARTINVESTIGATIONCD2 varchar(2) NULL,
+    PARTINVESTIGATIONDT datetime NULL,
+    SERVICESITE2 varchar(3) NULL,
+    STATEWICID2 varchar(8) NULL,
+    WICSTATUS2 varchar(1) NULL,
+    PARTICIPATIONCYM2 int NULL,
+    CERTEFFECTIVEDATE2 datetime NULL,
+    PARTSTARTDATE2 datetime NULL,
+    GENDER2 varchar(1) NULL,
+    DATEOFBIRTH2 datetime NULL,
+    LIVFSTR2 varchar(1) NULL,
+    WEIGHTPOUNDS int NULL,
+    WEIGHTOUNCES int NULL,
+    LASTNAME2 varchar(25) NULL,
+    FIRSTNAME2 varchar(20) NULL,
+    MIDDLEINITIAL2 varchar(1) NULL,
+    AUTHLASTNAME2 varchar(25) NULL,
+    AUTHFIRSTNAME2 varchar(20) NULL,
+    MIDINITIAL2 varchar(1) NULL,
+    ADDRESS2 varchar(50) NULL,
+    CITY2 varchar(30) NULL
+);
+
+-- V_FI_REDEMPTIONS (a view in the product; a table here): Mapping/FIRedemptionListItemMapping.vb
+CREATE TABLE V_FI_REDEMPTIONS (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    WICSTATUS varchar(20) NULL,
+    FOODINSTRUMENTTYPE varchar(5) NULL,
+    PRIORITY varchar(1) NULL,
+    FIAMOUNTREDEEMED decimal(18,2) NULL,
+    FITYPENUMISSUED int NULL,
+    FITYPEREDEEMED int NULL,
+    TOTALFIISSUED int NULL,
+    TOTALFIREDEEMED int NULL,
+    PAIDDATE datetime NULL
+);
+
+-- V_FORMULA_COMPLIANCE_ITEMS (a view in the product; a table here): Mapping/FormulaComplianceListItemMapping.vb, Mapping/FormulaContNContReportListItemMapping.vb
+CREATE TABLE V_FORMULA_COMPLIANCE_ITEMS (
+    WICStatus varchar(1) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    PARTICIPATIONCYM int NULL,
+    CountContMilkCon int NULL,
+    CountContMilkPow int NULL,
+    CountContReadyMilk int NULL,
+    CountContSoyCon int NULL,
+    CountContSoyPow int NULL,
+    CountContReadySoy int NULL,
+    CountNContMilkCon int NULL,
+    CountNContMilkPow int NULL,
+    CountNContReadyMilk int NULL,
+    CountNContSoyCon int NULL,
+    CountNContSoyPow int NULL,
+    CountNContReadySoy int NULL,
+    CountMilkSpecialCont int NULL,
+    CountMilkSpecialPow int NULL,
+    CountReadyMilkSpecial int NULL,
+    CountSoySpecialCont int NULL,
+    CountSoySpecialPow int NULL,
+    CountReadySoySpecial int NULL
+);
+
+-- V_FORMULA_USAGE_ITEMS (a view in the product; a table here): Mapping/FormulaUsageListItemMapping.vb
+CREATE TABLE V_FORMULA_USAGE_ITEMS (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    WICSTATUS varchar(1) NULL,
+    FOODINSTRUMENTTYPE varchar(5) NULL,
+    FITYPENUMISSUED int NULL,
+    FITYPEREDEEMED int NULL,
+    FIAMOUNTREDEEMED decimal(18,2) NULL,
+    PARTICIPANTISSUED int NULL,
+    FORMULADESCRIPTION varchar(121) NULL,
+    FIRSTNAME varchar(20) NULL,
+    LASTNAME varchar(25) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    ADDRESS varchar(50) NULL,
+    CITY varchar(30) NULL,
+    StateCD varchar(2) NULL,
+    ZIP varchar(9) NULL,
+    WICSTATUSDESC varchar(20) NULL,
+    DistributionItemID int NULL,
+    PARTICIPATIONDATE varchar(6) NULL
+);
+
+-- V_GOALSETTING (a view in the product; a table here): Mapping/GoalSettingListItemMapping.vb
+CREATE TABLE V_GOALSETTING (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    GOALDESCRIPTION varchar(135) NULL,
+    WICSTATUS int NULL,
+    CERTENDDATE datetime NULL,
+    CERTTERMDATE datetime NULL,
+    SETGOALCOUNT int NULL,
+    METGOALCOUNT int NULL,
+    CONTINUESGOALCOUNT int NULL,
+    METGOALPOOROUTCOMECOUNT int NULL,
+    TRIEDCOUNT int NULL,
+    NEVERTRIEDCOUNT int NULL,
+    TRIEDBUTSTOPPEDCOUNT int NULL,
+    NOFOLLOWUPCOUNT int NULL,
+    NOTSPECIFIEDCOUNT int NULL,
+    METGOALPERCENT int NULL,
+    CONTINUESGOALPERCENT int NULL,
+    METGOALPOOROUTCOMEPERCENT int NULL,
+    TRIEDPERCENT int NULL,
+    NEVERTRIEDPERCENT int NULL,
+    TRIEDBUTSTOPPEDPERCENT int NULL,
+    NOFOLLOWUPPERCENT int NULL,
+    NOTSPECIFIEDPERCENT int NULL
+);
+
+-- V_INCOME_ELIGIBILITY (a view in the product; a table here): Mapping/IncomeEligibilityListItemMapping.vb
+CREATE TABLE V_INCOME_ELIGIBILITY (
+    AgencyID varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteID varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    WICStatus varchar(1) NULL,
+    WICStatusDescription varchar(8) NULL,
+    RaceEthnicity varchar(3) NULL,
+    RaceDescription varchar(135) NULL,
+    ProofOfIncome varchar(1) NULL,
+    ProofOfIncomeDescription varchar(135) NULL,
+    WICSubStatus varchar(8) NULL,
+    WicSubStatusDescription varchar(27) NULL,
+    PriorityDescription varchar(16) NULL,
+    CertificationPriority varchar(1) NULL,
+    Poverty100 int NULL,
+    Poverty125 int NULL,
+    Poverty175 int NULL,
+    Poverty185 int NULL,
+    Poverty250 int NULL,
+    PovertyAbove250 int NULL
+);
+
+-- V_INCOME_GUIDELINES (a view in the product; a table here): Mapping/IncomeGuidelineListItemMapping.vb
+CREATE TABLE V_INCOME_GUIDELINES (
+    FISCALYEAR varchar(4) NULL,
+    HOUSEHOLDSIZE int NULL,
+    POVERTY100 int NULL,
+    POVERTY133 int NULL,
+    POVERTY170 int NULL,
+    POVERTY185 int NULL
+);
+
+-- V_MEDICAID_ADJUNCTIVE_ITEMS (a view in the product; a table here): Mapping/MedicaidAdjunctiveListItemMapping.vb
+CREATE TABLE V_MEDICAID_ADJUNCTIVE_ITEMS (
+    AgencyId varchar(3) NULL,
+    ServiceSiteId varchar(3) NULL,
+    CountInfant int NULL,
+    Child12Cnt int NULL,
+    Child23Cnt int NULL,
+    Child34Cnt int NULL,
+    Child45Cnt int NULL,
+    PregnantCnt int NULL,
+    BreastFedCnt int NULL,
+    NonBreastFedCnt int NULL,
+    MedInfantCnt int NULL,
+    MedChild12Cnt int NULL,
+    MedChild23Cnt int NULL,
+    MedChild34Cnt int NULL,
+    MedChild45Cnt int NULL,
+    MedPregnantCnt int NULL,
+    MedBreastfedCnt int NULL,
+    MedNonBreastfedCnt int NULL,
+    CertEffectiveDateCYM varchar(6) NULL
+);
+
+-- V_MIGRANT_ENROLLMENT (a view in the product; a table here): Mapping/MigrantReportListItemMapping.vb
+CREATE TABLE V_MIGRANT_ENROLLMENT (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    PRIORITY varchar(1) NULL,
+    RACEETHNICITY varchar(3) NULL,
+    RACEDESC varchar(135) NULL,
+    COUNTPREGNANT int NULL,
+    COUNTBREASTFED int NULL,
+    COUNTNONBREASTFED int NULL,
+    COUNTINFANTS int NULL,
+    COUNTCHILDREN int NULL,
+    ParticipationCYM int NULL
+);
+
+-- V_MONTHLY_TERMINATION_DETAIL (a view in the product; a table here): Mapping/MonthlyTerminationDetailListItemMapping.vb
+CREATE TABLE V_MONTHLY_TERMINATION_DETAIL (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    TERMREASON varchar(1) NULL,
+    TERMREASONDESC varchar(135) NULL,
+    REPORTEDCYM varchar(6) NULL,
+    FIRSTNAME varchar(20) NULL,
+    LASTNAME varchar(25) NULL,
+    STATEWICID varchar(8) NULL,
+    CERTWICSTATUS varchar(1) NULL,
+    CERTTERMDATE datetime NULL,
+    ServiceSiteName varchar(50) NULL,
+    Name varchar(50) NULL
+);
+
+-- V_MONTHLY_TERMINATION_SUMMARY (a view in the product; a table here): Mapping/MonthlyTerminationSummaryListItemMapping.vb
+CREATE TABLE V_MONTHLY_TERMINATION_SUMMARY (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    TERMREASON varchar(2) NULL,
+    TERMREASONDESC varchar(135) NULL,
+    COUNTPREGNANT int NULL,
+    COUNTBREASTFED int NULL,
+    COUNTNONBREASTFED int NULL,
+    COUNTINFANTS int NULL,
+    COUNTCHILDREN int NULL,
+    NAME varchar(50) NULL,
+    servicesitename varchar(50) NULL
+);
+
+-- V_NEWLY_ENROLLED_PREGNANCY_TRIMESTER_DETAIL (a view in the product; a table here): Mapping/NewlyEnrolledPregnancyTrimesterDetailListItemMapping.vb
+CREATE TABLE V_NEWLY_ENROLLED_PREGNANCY_TRIMESTER_DETAIL (
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    StateCd varchar(2) NULL,
+    RaceCode varchar(3) NULL,
+    RaceName varchar(135) NULL,
+    Trimester11 int NULL,
+    Trimester12 int NULL,
+    Trimester13 int NULL,
+    Trimester1N int NULL,
+    Trimester21 int NULL,
+    Trimester22 int NULL,
+    Trimester23 int NULL,
+    Trimester2N int NULL,
+    Trimester31 int NULL,
+    Trimester32 int NULL,
+    Trimester33 int NULL,
+    Trimester3N int NULL,
+    ParticipationCYM varchar(6) NULL
+);
+
+-- V_NON_PARTICIPATION_REASON (a view in the product; a table here): Mapping/NonParticipationReasonListItemMapping.vb
+CREATE TABLE V_NON_PARTICIPATION_REASON (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    statecd varchar(2) NULL,
+    CERTTERMREASON varchar(1) NULL,
+    CERTTERMDESC varchar(135) NULL,
+    WOMENP int NULL,
+    WOMENB int NULL,
+    WOMENN int NULL,
+    INFANTS int NULL,
+    CHILDREN int NULL,
+    CERTTERMDATE datetime NULL
+);
+
+-- V_NUTRITION_CONTACTS (a view in the product; a table here): Mapping/NutritionContactReportListItemMapping.vb
+CREATE TABLE V_NUTRITION_CONTACTS (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    EDUCATIONCONTACTTYPE varchar(34) NULL,
+    CountPrenatalWomenTrimester1 int NULL,
+    CountPrenatalWomenTrimester2 int NULL,
+    CountPrenatalWomenTrimester3 int NULL,
+    CountNonBreastFed int NULL,
+    CountBreastFed int NULL,
+    CountInFants int NULL,
+    CountChildren int NULL,
+    SortCode int NULL,
+    CERTENDDATE datetime NULL
+);
+
+-- V_PARTICIPANTS_FI_ISSUED (a view in the product; a table here): Mapping/ParticipantIssuedFIListItemMapping.vb
+CREATE TABLE V_PARTICIPANTS_FI_ISSUED (
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    WICSTATUS varchar(1) NULL,
+    WICSTATUSDESC varchar(8) NULL,
+    WICSUBSTATUS varchar(1) NULL,
+    WICSUBSTATUSDESC varchar(17) NULL,
+    PRIORITY varchar(1) NULL,
+    PRIORITYDESC varchar(10) NULL,
+    PARTICIPATIONCYM int NULL,
+    CLCount int NULL
+);
+
+-- V_PARTICIPANT_INSURANCE_TYPE_ITEMS (a view in the product; a table here): Mapping/ParticipantInsuranceTypeListItemMapping.vb
+CREATE TABLE V_PARTICIPANT_INSURANCE_TYPE_ITEMS (
+    COUNTYCD varchar(3) NULL,
+    COUNTYNAME varchar(30) NULL,
+    INSURANCETYPE varchar(1) NULL,
+    INSURANCE varchar(135) NULL,
+    MEDICALHOMETYPE varchar(1) NULL,
+    MEDICALHOME varchar(135) NULL,
+    COUNTINFANTS int NULL,
+    COUNTCHILDREN int NULL,
+    COUNTPREGNANT int NULL,
+    COUNTBREASTFED int NULL,
+    COUNTNONBREASTFED int NULL,
+    ParticipationCYM int NULL
+);
+
+-- V_REPORTED_PARTICIPATION_UNDUP (a view in the product; a table here): Mapping/ParticipationUndupListItemMapping.vb
+CREATE TABLE V_REPORTED_PARTICIPATION_UNDUP (
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    WICSTATUS varchar(1) NULL,
+    PARTICIPATIONCYM int NULL,
+    FISCALYEAR int NULL
+);
+
+-- V_REPORTED_VS_CASELOAD_ASSIGNED (a view in the product; a table here): Mapping/ReportedVsCaseloadAssignedListItemMapping.vb
+CREATE TABLE V_REPORTED_VS_CASELOAD_ASSIGNED (
+    COUNTY varchar(3) NULL,
+    COUNTYDESC varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    WICSTATUS varchar(1) NULL,
+    WICSTATUSDESC varchar(8) NULL,
+    MUNICIPALITY varchar(3) NULL,
+    MUNICIPALITYDESC varchar(135) NULL,
+    WICSTATUSORDER int NULL,
+    CASELOADASSIGNED int NULL,
+    RPTDPARTIC int NULL,
+    PARTICIPATIONCYM int NULL
+);
+
+-- V_RISKFACTOR_AT_CERTIFICATION_CHILD (a view in the product; a table here): Mapping/RiskFactorAtCertChildListItemMapping.vb
+CREATE TABLE V_RISKFACTOR_AT_CERTIFICATION_CHILD (
+    AgencyID varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    StateCd varchar(2) NULL,
+    CertEffectiveDate datetime NULL,
+    RiskCode varchar(3) NULL,
+    Child13Cnt int NULL,
+    Child35Cnt int NULL,
+    WhiteCnt int NULL,
+    BlackCnt int NULL,
+    HispanicCnt int NULL,
+    AsianCnt int NULL,
+    OtherCnt int NULL
+);
+
+-- V_RISKFACTOR_AT_CERTIFICATION_INFANT (a view in the product; a table here): Mapping/RiskFactorAtCertInfantListItemMapping.vb
+CREATE TABLE V_RISKFACTOR_AT_CERTIFICATION_INFANT (
+    AgencyID varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    StateCd varchar(2) NULL,
+    CertEffectiveDate datetime NULL,
+    RiskCode varchar(3) NULL,
+    WhiteCnt int NULL,
+    BlackCnt int NULL,
+    HispanicCnt int NULL,
+    AsianCnt int NULL,
+    OtherCnt int NULL
+);
+
+-- V_RISKFACTOR_AT_CERTIFICATION_WOMAN (a view in the product; a table here): Mapping/RiskFactorAtCertWomanListItemMapping.vb
+CREATE TABLE V_RISKFACTOR_AT_CERTIFICATION_WOMAN (
+    AgencyID varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    StateCd varchar(2) NULL,
+    RiskCode varchar(3) NULL,
+    PregnantCnt int NULL,
+    BreastfedCnt int NULL,
+    NBreastfedCnt int NULL,
+    WhiteCnt int NULL,
+    BlackCnt int NULL,
+    HispanicCnt int NULL,
+    AsianCnt int NULL,
+    OtherCnt int NULL,
+    CertEffectiveDate datetime NULL
+);
+
+-- V_SO_FOOD_PRESCRIPTIONS (a view in the product; a table here): Mapping/FoodPrescriptionReportListItemMapping.vb
+CREATE TABLE V_SO_FOOD_PRESCRIPTIONS (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    StateCd varchar(2) NULL,
+    STATUS varchar(1) NULL,
+    FOODPRESCRIPTIONTYPEID int NULL,
+    DESCRIPTION varchar(60) NULL,
+    QUANTITY int NULL,
+    PRTCPNTCOUNT int NULL,
+    ISSUEDCOUNT int NULL,
+    PrescriptionDate datetime NULL
+);
+
+-- V_STATEWIDE_EDUCATION_SUMMARY (a view in the product; a table here): Mapping/StatewideEducationContactsListItemMapping.vb
+CREATE TABLE V_STATEWIDE_EDUCATION_SUMMARY (
+    AgencyID varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    Flag varchar(2) NULL,
+    WicStatus varchar(1) NULL,
+    CertEndDate datetime NULL,
+    ParticipantCount int NULL
+);
+
+-- V_SUPPLEMENTAL_STATISTICS (a view in the product; a table here): Mapping/SummaryStatisticsSupplementalListItemMapping.vb
+CREATE TABLE V_SUPPLEMENTAL_STATISTICS (
+    StateWICID varchar(10) NULL,
+    AgencyID varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteID varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    CertWICStatus varchar(1) NULL,
+    WICStatusDescription varchar(30) NULL,
+    RiskFactor varchar(3) NULL,
+    RiskFactorDescription varchar(60) NULL,
+    Age12Months int NULL,
+    Age12To18Months int NULL,
+    Age18To24Months int NULL,
+    Age24To30Months int NULL,
+    Age30To36Months int NULL,
+    Age36To48Months int NULL,
+    Age48To60Months int NULL,
+    Age15Years int NULL,
+    Age15To18Years int NULL,
+    Age18To35Years int NULL,
+    Age35Years int NULL,
+    REPORTTOTAL int NULL
+);
+
+-- V_USDA_DATA (a view in the product; a table here): Mapping/USDAClientListItemMapping.vb
+CREATE TABLE V_USDA_DATA (
+    STATEWICID varchar(8) NULL,
+    DATEOFBIRTH datetime NULL,
+    FIRSTNAME varchar(20) NULL,
+    GENDER varchar(1) NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    LASTNAME varchar(25) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    WICSTATUS varchar(1) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    CATEGORICALINELIGIBILITYDATE datetime NULL,
+    CERTENDDATE datetime NULL,
+    TERMINATED varchar(1) NULL,
+    TERMINATEDDATE datetime NULL,
+    MEDICAID varchar(1) NULL,
+    RACEETHNICITY varchar(3) NULL,
+    EDUCATIONLEVEL varchar(1) NULL,
+    CertEffectiveDate varchar(10) NULL,
+    CERTASSIGNEDPRIORITY varchar(10) NULL,
+    MIGRANT varchar(2) NULL,
+    HOUSHOLDCOUNT int NULL,
+    FEDSTATECD varchar(20) NULL
+);
+
+-- V_USDA_FOODPACKAGE (a view in the product; a table here): Mapping/USDAFoodPackageListItemMapping.vb
+CREATE TABLE V_USDA_FOODPACKAGE (
+    FOODINSTRUMENTTYPE varchar(10) NULL,
+    STATEWICID varchar(8) NULL,
+    PARTICIPATIONDATE datetime NULL
+);
+
+-- ======== 046_WIC
+
+-- AddressCrossRef: WIC/Common/Mapping/AddressCrossRefMapping.vb
+CREATE TABLE AddressCrossRef (
+    AddressCrossRefID int NOT NULL,
+    TableName varchar(8) NULL,
+    TableKey varchar(10) NULL,
+    AddressID int NULL,
+    AddressType varchar(5) NULL,
+    Active varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (AddressCrossRefID)
+);
+
+-- AGECATEGORY: WIC/Common/Mapping/AgeCategoryMapping.vb
+CREATE TABLE AGECATEGORY (
+    AGECATEGORYID varchar(1) NOT NULL,
+    WICSTATUS varchar(1) NOT NULL,
+    DESCRIPTION varchar(30) NULL,
+    AGEMETHOD varchar(1) NULL,
+    MINAGE int NULL,
+    MAXAGE int NULL,
+    SORTVALUE int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    ACTIVE varchar(1) NULL,
+    PRIMARY KEY (AGECATEGORYID, WICSTATUS)
+);
+
+-- CLASSTYPE: WIC/Common/Mapping/ClassTypeMapping.vb
+CREATE TABLE CLASSTYPE (
+    CLASSTYPEID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    TOPIC varchar(50) NULL,
+    SHORTDESCRIPTION varchar(10) NULL,
+    CLASSLEVEL varchar(1) NULL,
+    NODELETE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    CLASSREMINDERINTERVAL int NULL,
+    PRIMARY KEY (CLASSTYPEID)
+);
+
+-- Contact: WIC/Common/Mapping/ContactMapping.vb
+CREATE TABLE Contact (
+    ContactID int NOT NULL,
+    Salutation varchar(5) NULL,
+    FirstName varchar(20) NULL,
+    MiddleInitial varchar(1) NULL,
+    LastName varchar(25) NULL,
+    Suffix varchar(5) NULL,
+    Telephone varchar(10) NULL,
+    Extension varchar(8) NULL,
+    CellNumber varchar(10) NULL,
+    FaxNumber varchar(10) NULL,
+    SSN varchar(9) NULL,
+    EmailAddress1 varchar(100) NULL,
+    EmailAddress2 varchar(100) NULL,
+    WICStores int NULL,
+    NonWICStores int NULL,
+    DateOfBirth datetime NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (ContactID)
+);
+
+-- ContactCrossRef: WIC/Common/Mapping/ContactCrossRefMapping.vb
+CREATE TABLE ContactCrossRef (
+    ContactCrossRefID int NOT NULL,
+    TableName varchar(8) NULL,
+    TableKey int NULL,
+    ContactID int NULL,
+    ContactType varchar(5) NULL,
+    Active varchar(1) NULL,
+    PercentageOfType float NULL,
+    Title varchar(2) NULL,
+    DateAssociated datetime NULL,
+    DateDisassociated datetime NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (ContactCrossRefID)
+);
+
+-- EBTNOTIFICATION: WIC/Common/Mapping/EBTNOTIFICATIONMapping.vb
+CREATE TABLE EBTNOTIFICATION (
+    NOTIFICATIONID int NOT NULL,
+    FIRSTNAME varchar(50) NULL,
+    LASTNAME varchar(50) NULL,
+    EMAIL varchar(100) NULL,
+    ProcessType varchar(100) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (NOTIFICATIONID)
+);
+
+-- EMAILCONTENT: WIC/Common/Mapping/EmailContentMapping.vb
+CREATE TABLE EMAILCONTENT (
+    PROCESSNAME varchar(25) NOT NULL,
+    SYSTEMNAME varchar(25) NOT NULL,
+    PRIORITY varchar(1) NULL,
+    SUBJECT varchar(50) NULL,
+    MESSAGECONTENT text NULL,
+    PRIMARY KEY (PROCESSNAME, SYSTEMNAME)
+);
+
+-- EMAILRECIPIENT: WIC/Common/Mapping/EmailRecipientMapping.vb
+CREATE TABLE EMAILRECIPIENT (
+    PROCESSNAME varchar(25) NOT NULL,
+    SYSTEMNAME varchar(25) NOT NULL,
+    EMAILADDRESS varchar(100) NOT NULL,
+    RECIPIENTNAME varchar(50) NULL,
+    RECIPIENTTYPE int NULL,
+    PRIMARY KEY (PROCESSNAME, SYSTEMNAME, EMAILADDRESS)
+);
+
+-- EVENTLOG: WIC/Common/Mapping/EventLogItemMapping.vb
+CREATE TABLE EVENTLOG (
+    EVENTLOGID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    PROCESSCODE varchar(255) NULL,
+    LOGTEXT varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EVENTLOGID)
+);
+
+-- ExceptionLog: WIC/Common/Mapping/ExceptionLogMapping.vb
+CREATE TABLE ExceptionLog (
+    ExceptionLogID int NOT NULL,
+    MachineName varchar(50) NULL,
+    UserName varchar(50) NULL,
+    Message varchar(1000) NULL,
+    FormatedException varchar(5000) NULL,
+    AdditionalText varchar(255) NULL,
+    DataText varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ExceptionLogID)
+);
+
+-- HEALTHFACILITY: WIC/Common/Mapping/HealthFacilityMapping.vb
+CREATE TABLE HEALTHFACILITY (
+    HEALTHFACILITYID int NOT NULL,
+    NAME varchar(50) NULL,
+    ADDRESS varchar(50) NULL,
+    CITY varchar(16) NULL,
+    STATECD varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (HEALTHFACILITYID)
+);
+
+-- Interview: RALRIVEL/Common/Mapping/InterviewMapping.vb
+CREATE TABLE Interview (
+    InterviewID int NOT NULL,
+    InterviewType varchar(10) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (InterviewID)
+);
+
+-- InterviewAnswer: RALRIVEL/Common/Mapping/InterviewAnswerMapping.vb
+CREATE TABLE InterviewAnswer (
+    InterviewID int NOT NULL,
+    InterviewQuestionID bigint NOT NULL,
+    InterviewAnswerID int NOT NULL,
+    NextInterviewQuestionID int NULL,
+    InterviewTextID int NULL,
+    RequireComment bit NULL,
+    Active bit NULL,
+    SortValue int NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    NextAction varchar(10) NULL,
+    PRIMARY KEY (InterviewID, InterviewQuestionID, InterviewAnswerID)
+);
+
+-- InterviewComment: RALRIVEL/Common/Mapping/StringTableRowMapping.vb
+CREATE TABLE InterviewComment (
+    InterviewCommentID int NOT NULL,
+    SHA1Hash varchar(28) NULL,
+    Description varchar(255) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (InterviewCommentID)
+);
+
+-- InterviewName: RALRIVEL/Common/Mapping/StringTableRowMapping.vb
+CREATE TABLE InterviewName (
+    InterviewNameID int NOT NULL,
+    SHA1Hash varchar(28) NULL,
+    Description varchar(255) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (InterviewNameID)
+);
+
+-- InterviewQuestion: RALRIVEL/Common/Mapping/InterviewQuestionMapping.vb
+CREATE TABLE InterviewQuestion (
+    InterviewID int NOT NULL,
+    InterviewQuestionID bigint NOT NULL,
+    QuestionType varchar(10) NULL,
+    AnswerType varchar(10) NULL,
+    InterviewTextID int NULL,
+    InterviewNameID int NULL,
+    RequireAnswer bit NULL,
+    EffectiveDate datetime NULL,
+    EndDate datetime NULL,
+    SortValue int NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (InterviewID, InterviewQuestionID)
+);
+
+-- InterviewShortAnswer: RALRIVEL/Common/Mapping/StringTableRowMapping.vb
+CREATE TABLE InterviewShortAnswer (
+    InterviewShortAnswerID int NOT NULL,
+    SHA1Hash varchar(28) NULL,
+    Description varchar(255) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (InterviewShortAnswerID)
+);
+
+-- InterviewText: RALRIVEL/Common/Mapping/StringTableRowMapping.vb
+CREATE TABLE InterviewText (
+    InterviewTextID int NOT NULL,
+    SHA1Hash varchar(28) NULL,
+    Description varchar(255) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (InterviewTextID)
+);
+
+-- MONITORRESOURCE: WIC/Common/Mapping/MonitorResourceMapping.vb
+CREATE TABLE MONITORRESOURCE (
+    MONITORRESOURCEID int NOT NULL,
+    USERID varchar(6) NULL,
+    NAME varchar(101) NULL,
+    RESOURCETYPE varchar(50) NULL,
+    ISACTIVE varchar(1) NULL,
+    NODELETE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MONITORRESOURCEID)
+);
+
+-- OnDemandBankPaidFileProcess: WIC/Common/Mapping/OnDemandBankPaidFileProcessMapping.vb
+CREATE TABLE OnDemandBankPaidFileProcess (
+    OnDemandBankPaidFileProcessID int NULL,
+    AccessDateTime datetime NULL,
+    AccessUserID varchar(50) NULL,
+    CreateUserId varchar(50) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserId varchar(50) NULL,
+    ModifyDttm datetime NULL
+);
+
+-- RACEETHNICITY: WIC/Common/Mapping/RaceEthnicityListItemMapping.vb
+CREATE TABLE RACEETHNICITY (
+    WICRACEETHNICITYCD varchar(3) NOT NULL,
+    ETHNICITYCD varchar(1) NULL,
+    RACE1CD varchar(1) NULL,
+    RACE2CD varchar(1) NULL,
+    RACE3CD varchar(1) NULL,
+    RACE4CD varchar(1) NULL,
+    RACE5CD varchar(1) NULL,
+    RACEDESCRIPTION varchar(150) NULL,
+    ETHNICITYDESCRIPTION varchar(150) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WICRACEETHNICITYCD)
+);
+
+-- SecuritySettings: WIC/Common/Mapping/SecuritySettingsMapping.vb
+CREATE TABLE SecuritySettings (
+    SecuritySettingsID int NOT NULL,
+    PwdMinimumLength int NULL,
+    PwdExpiresAfterDays int NULL,
+    PwdCannotReuseLast int NULL,
+    PwdFormatUpper varchar(1) NULL,
+    PwdFormatLower varchar(1) NULL,
+    PwdFormatNumeric varchar(1) NULL,
+    PwdFormatSpecialCharacters varchar(1) NULL,
+    PwdDictionaryCheck varchar(1) NULL,
+    PwdDefaultType varchar(1) NULL,
+    PwdResetValue varchar(16) NULL,
+    LockoutAfterAttempts int NULL,
+    LockoutMinutes int NULL,
+    UserSessionTimeoutMinutes int NULL,
+    CreateUserId varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserId varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (SecuritySettingsID)
+);
+
+-- SpiritInfo: WIC/Common/Mapping/SpiritInfoMapping.vb
+CREATE TABLE SpiritInfo (
+    Name varchar(30) NOT NULL,
+    Value varchar(50) NULL,
+    Description varchar(100) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (Name)
+);
+
+-- USERPROFILE: WIC/Common/Mapping/UserProfileMapping.vb, 056_WIC/src/RALRIVEL/Security/Mapping/UserMapping.vb, 056_WIC/src/RALRIVEL/Security/Mapping/UserProfileMapping.vb
+CREATE TABLE USERPROFILE (
+    USERID varchar(20) NOT NULL,
+    PASSWORD varchar(50) NULL,
+    LASTNAME varchar(50) NULL,
+    FIRSTNAME varchar(50) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    INACTIVEDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    Active varchar(1) NULL,
+    PARTLISTVIEWDEFAULT varchar(1) NULL,
+    PASSWORDSETDATE datetime NULL,
+    PwdChangeNextLogin varchar(1) NULL,
+    PwdExpires varchar(1) NULL,
+    PwdDefaultVariable varchar(4) NULL,
+    LockedOut varchar(1) NULL,
+    SetLockedOutDtTm varchar(1) NULL,
+    LockedOutDtTm datetime NULL,
+    PRIMARY KEY (USERID)
+);
+
+-- V_EVENT_LOG_ITEMS (a view in the product; a table here): WIC/Common/Mapping/EventLogMapping.vb
+CREATE TABLE V_EVENT_LOG_ITEMS (
+    EVENTLOGID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    PROCESSCODE varchar(255) NULL,
+    PROCESSDESCRIPTION varchar(255) NULL,
+    LOGTEXT varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EVENTLOGID)
+);
+
+-- WICSTATUS: WIC/Common/Mapping/WicStatusMapping.vb
+CREATE TABLE WICSTATUS (
+    WICSTATUS varchar(1) NOT NULL,
+    Description varchar(20) NULL,
+    PRIMARY KEY (WICSTATUS)
+);
+
+-- ======== 047_RalrivelDataSynchronizationMIMET
+
+-- Checkout: Mapping/CheckoutMapping.vb
+CREATE TABLE Checkout (
+    ID int NOT NULL,
+    MachineName varchar(50) NULL,
+    CheckOutStart datetime NULL,
+    CheckOutFinish datetime NULL,
+    CheckOutByAppUserID varchar(50) NULL,
+    CheckInStart datetime NULL,
+    CheckInFinish datetime NULL,
+    CheckInByAppUserID varchar(50) NULL,
+    CreatedDate datetime NULL,
+    CreatedByAppUserID varchar(50) NULL,
+    ModifyDtTm datetime NULL,
+    LastModifiedByAppUserID varchar(50) NULL,
+    PRIMARY KEY (ID)
+);
+
+-- MIMETOOverallMetricMapping: Mapping/MIMETOOverallMetricMapping.vb
+CREATE TABLE MIMETOOverallMetricMapping (
+    MachineName varchar(50) NULL,
+    TypeOfSynchronization varchar(50) NULL,
+    StartDateTime datetime NULL,
+    UserID varchar(50) NULL,
+    EndDateTime datetime NULL,
+    ID int NOT NULL,
+    DataSyncType varchar(1) NULL,
+    CreatedDate datetime NULL,
+    RecordVolume int NULL,
+    RecordConflicts int NULL,
+    MACAddress varchar(50) NULL,
+    Duration datetime NULL,
+    PRIMARY KEY (ID)
+);
+
+-- MIMETO_ClinicDownloadSettings: Mapping/MIMETO_ClinicDownloadSettingsMapping.vb
+CREATE TABLE MIMETO_ClinicDownloadSettings (
+    ClinicDownloadSettingsID int NOT NULL,
+    MimetoClinicID varchar(25) NULL,
+    DownloadSettingsID int NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (ClinicDownloadSettingsID)
+);
+
+-- MIMETO_DownloadSettings: Mapping/MIMETO_DownloadSettingsMapping.vb
+CREATE TABLE MIMETO_DownloadSettings (
+    DownloadSettingsID int NOT NULL,
+    Description varchar(100) NULL,
+    CertHistNum int NULL,
+    BenefitHistNum int NULL,
+    DownloadAlertData varchar(1) NULL,
+    DownloadHouseholdHistoryData varchar(1) NULL,
+    DownloadTransferHistoryData varchar(1) NULL,
+    DownloadImagesSelectedClinic int NULL,
+    DownloadImagesSkeletonClinic int NULL,
+    Active varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DownloadSettingsID)
+);
+
+-- ======== 048_WICDirectDistribution
+
+-- DIRECTDISTRIBUTIONTRANS: Mapping/DirectDistributionTransMapping.vb
+CREATE TABLE DIRECTDISTRIBUTIONTRANS (
+    DIRECTDISTRIBUTIONTRANSID int NOT NULL,
+    TRANSDT datetime NULL,
+    STATEWICID varchar(8) NULL,
+    PROGRAMCODE varchar(1) NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    SERIALNO varchar(8) NULL,
+    FOODINSTRUMENTID int NULL,
+    PEERGROUP int NULL,
+    VENDORID varchar(255) NULL,
+    STAMPNUMBER varchar(1) NULL,
+    STATUS varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DIRECTDISTRIBUTIONTRANSID)
+);
+
+-- DIRECTDISTRIBUTIONTRANSITEM: Mapping/DirectDistributionTransItemMapping.vb
+CREATE TABLE DIRECTDISTRIBUTIONTRANSITEM (
+    DIRECTDISTRIBUTIONTRANSID int NOT NULL,
+    LINEITEMSEQ int NOT NULL,
+    FOODINSTRUMENTID int NULL,
+    DISTRIBUTIONITEMID int NULL,
+    INVENTORYID int NULL,
+    INVENTORYQTY int NULL,
+    SHELFPRICE decimal(18,2) NULL,
+    TOTALWICEQUIVALENTUNITSRDMD decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DIRECTDISTRIBUTIONTRANSID, LINEITEMSEQ)
+);
+
+-- FOODINSTRUMENTITEMREDEEMED: Mapping/FoodInstrumentItemRedeemedMapping.vb
+CREATE TABLE FOODINSTRUMENTITEMREDEEMED (
+    REDEEMEDITEMID int NOT NULL,
+    FOODINSTRUMENTID int NULL,
+    DISTRIBUTIONITEMID int NULL,
+    REDEEMEDQUANTITY decimal(18,2) NULL,
+    UPCCD varchar(20) NULL,
+    UPCPACKAGESIZEUNITS decimal(18,2) NULL,
+    CARDNUMBER varchar(16) NULL,
+    PURCHASEDATE datetime NULL,
+    PAIDAMOUNT int NULL,
+    CLAIMAMOUNT int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    INVENTORYLOCATIONID int NULL,
+    PRIMARY KEY (REDEEMEDITEMID)
+);
+
+-- RedeemedHeldReciept: Mapping/RedeemedHeldRecieptMapping.vb
+CREATE TABLE RedeemedHeldReciept (
+    RedeemedHeldRecieptId int NOT NULL,
+    HouseholdID varchar(8) NULL,
+    STATEWICID varchar(8) NULL,
+    BenefitNumber varchar(8) NULL,
+    UPCCD varchar(20) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    ITEMPRICE int NULL,
+    ITEMWeight int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (RedeemedHeldRecieptId)
+);
+
+-- V_DIRECTDIST_BRAND_FOOD_ITEMS (a view in the product; a table here): DistributeFoodMapping.vb
+CREATE TABLE V_DIRECTDIST_BRAND_FOOD_ITEMS (
+    BRANDFOODITEM varchar(8) NULL,
+    BASEFOODCATEGORYID varchar(1) NULL,
+    UNITS int NULL,
+    UNITPRICE decimal(18,2) NULL,
+    TOTALPRICE decimal(18,2) NULL,
+    INVENTORYID int NULL,
+    INVENTORYLOCATIONID int NULL
+);
+
+-- V_DIRECTDIST_GROCERY_LIST (a view in the product; a table here): GroceryListMapping.vb
+CREATE TABLE V_DIRECTDIST_GROCERY_LIST (
+    HOUSEHOLDID varchar(8) NULL,
+    STATEWICID varchar(8) NULL,
+    LASTNAME varchar(25) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    SERIALNO varchar(8) NULL,
+    FIRSTUSEDATE datetime NULL,
+    LASTUSEDATE datetime NULL,
+    AUTHORIZEDREPNAME varchar(50) NULL,
+    AUTHORIZEDREP1NAME varchar(50) NULL,
+    AUTHORIZEDREP2NAME varchar(50) NULL
+);
+
+-- V_DIRECTDIST_GROCERY_LIST_DETAIL (a view in the product; a table here): GroceryListDetailMapping.vb
+CREATE TABLE V_DIRECTDIST_GROCERY_LIST_DETAIL (
+    GROCERYSUMMARYDETAIL varchar(75) NULL,
+    DISTRIBUTIONITEMDETAIL varchar(130) NULL,
+    BRANDFOODITEMDETAIL varchar(90) NULL,
+    DISTRIBUTIONITEMID int NULL
+);
+
+-- V_DIRECTDIST_GROCERY_LIST_RECEIPT (a view in the product; a table here): GroceryListReceiptMapping.vb
+CREATE TABLE V_DIRECTDIST_GROCERY_LIST_RECEIPT (
+    PARTICIPANTINFO varchar(1000) NULL,
+    GROCERYSUMMARYDETAIL varchar(1000) NULL,
+    DISTRIBUTIONITEMDETAIL varchar(1000) NULL,
+    BRANDFOODITEMDETAIL varchar(1000) NULL,
+    TOTALLINE varchar(1000) NULL
+);
+
+-- V_DIRECTDIST_REDEEM_GROCERY_LIST (a view in the product; a table here): RedeemGroceryListMapping.vb
+CREATE TABLE V_DIRECTDIST_REDEEM_GROCERY_LIST (
+    STATEWICID varchar(8) NULL,
+    SERIALNO varchar(8) NULL,
+    PARTICIPANTNAME varchar(46) NULL,
+    FIRSTUSEDATE datetime NULL,
+    LASTUSEDATE datetime NULL,
+    DISTRIBUTIONITEMDESC varchar(65) NULL,
+    ITEMQUANTITY int NULL,
+    DISTRIBUTEDQTY int NULL,
+    AVAILABLEQTY int NULL,
+    TODAYREDEMPTION decimal(18,2) NULL,
+    PREVIOUSREDEMPTION decimal(18,2) NULL,
+    BASEFOODCATEGORYID varchar(1) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    ENABLEPRINTRECEIPT int NULL,
+    FOODINSTRUMENTID int NULL,
+    PROGRAMCODE varchar(1) NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    VENDORID varchar(6) NULL,
+    PEERGROUPCODE decimal(18,2) NULL,
+    STAMPNUMBER varchar(7) NULL
+);
+
+-- V_DIRECTDIST_VIEW_DIST_HISTORY (a view in the product; a table here): DistributionHistoryMapping.vb
+CREATE TABLE V_DIRECTDIST_VIEW_DIST_HISTORY (
+    BRANDFOODITEM varchar(8) NULL,
+    DISTRIBUTIONDATE datetime NULL,
+    UNITS int NULL,
+    UNITPRICE decimal(18,2) NULL,
+    TOTALPRICE decimal(18,2) NULL
+);
+
+-- ======== 049_WICFinancialManagement
+
+-- ACCOUNTINGPERIOD: Mapping/AccountingPeriodMapping.vb
+CREATE TABLE ACCOUNTINGPERIOD (
+    ACCTGYR int NOT NULL,
+    ACCTGPERIOD int NOT NULL,
+    ACCTGPERIODSTATUSCD varchar(1) NULL,
+    ACCTGPERIODDESC varchar(50) NULL,
+    STARTDT datetime NULL,
+    ENDDT datetime NULL,
+    MODIFYDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    PRIMARY KEY (ACCTGYR, ACCTGPERIOD)
+);
+
+-- FINANCIALACCOUNT: Mapping/FinancialAccountMapping.vb
+CREATE TABLE FINANCIALACCOUNT (
+    FINACCTCD int NOT NULL,
+    FINACCTNAME varchar(50) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FINACCTCD)
+);
+
+-- FINANCIALACCOUNTSUMMARY: Mapping/FinancialAccountSummaryMapping.vb
+CREATE TABLE FINANCIALACCOUNTSUMMARY (
+    FUNDID int NOT NULL,
+    FINACCTCD int NOT NULL,
+    NATURALACCTCD int NOT NULL,
+    ACCTGYR int NOT NULL,
+    ACCTGPERIOD int NOT NULL,
+    VALUETYPECD varchar(1) NOT NULL,
+    SUMMARYAMT decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FUNDID, FINACCTCD, NATURALACCTCD, ACCTGYR, ACCTGPERIOD, VALUETYPECD)
+);
+
+-- FUND: Mapping/FundMapping.vb
+CREATE TABLE FUND (
+    FUNDID int NOT NULL,
+    FUNDNAME varchar(120) NULL,
+    FUNDPROGRAMCD varchar(2) NULL,
+    FUNDCLASSCD varchar(1) NULL,
+    FUNDSUBCLASSCD varchar(2) NULL,
+    FUNDTYPECD varchar(1) NULL,
+    FISCALYRTYPECD varchar(1) NULL,
+    FUNDSTATUSCD varchar(1) NULL,
+    BEGINFISCALPERIOD int NULL,
+    ADDRESS1 varchar(50) NULL,
+    ADDRESS2 varchar(50) NULL,
+    CITY varchar(30) NULL,
+    STATECD varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    CONTACTSALUTATION varchar(5) NULL,
+    CONTACTFIRSTNAME varchar(20) NULL,
+    CONTACTLASTNAME varchar(25) NULL,
+    TELEPHONE varchar(20) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FUNDID)
+);
+
+-- FUNDFINANCIALACCT: Mapping/FundFinancialAccountMapping.vb
+CREATE TABLE FUNDFINANCIALACCT (
+    FUNDID int NOT NULL,
+    FINACCTCD int NOT NULL,
+    PRIMARY KEY (FUNDID, FINACCTCD)
+);
+
+-- FUNDOBLIGATIONVARIANT: Mapping/FundObligationVariantMapping.vb
+CREATE TABLE FUNDOBLIGATIONVARIANT (
+    STMTID int NOT NULL,
+    ACCTGYR int NOT NULL,
+    ACCTGPERIOD int NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    REDEMPTIONVARIANTVALUE decimal(18,2) NULL,
+    CASELOADVARIANTVALUE decimal(18,2) NULL,
+    INFLATIONVARIANTVALUE decimal(18,2) NULL,
+    PRIMARY KEY (STMTID, ACCTGYR, ACCTGPERIOD)
+);
+
+-- JOURNAL: Mapping/JournalMapping.vb
+CREATE TABLE JOURNAL (
+    JRNLID int NOT NULL,
+    ACCTGYR int NULL,
+    ACCTGPERIOD int NULL,
+    JRNLTYPECD varchar(2) NULL,
+    USERID varchar(20) NULL,
+    JRNLPOSTDT datetime NULL,
+    JRNLSTATUSCD varchar(1) NULL,
+    JRNLDESC varchar(200) NULL,
+    VALUETYPECD varchar(2) NULL,
+    ACCRUALCD varchar(1) NULL,
+    MODIFYDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    PRIMARY KEY (JRNLID)
+);
+
+-- JOURNALENTRY: Mapping/JournalEntryMapping.vb
+CREATE TABLE JOURNALENTRY (
+    JRNLID int NOT NULL,
+    JRNLENTRYSEQ int NOT NULL,
+    FUNDID int NULL,
+    FINACCTCD int NULL,
+    NATURALACCTCD int NULL,
+    AGENCYID varchar(3) NULL,
+    TRANDT datetime NULL,
+    TRANAMT decimal(18,2) NULL,
+    DEBITCREDITCD varchar(1) NULL,
+    TRANDESC varchar(200) NULL,
+    TRANREF varchar(20) NULL,
+    POSTPERIODIND varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (JRNLID, JRNLENTRYSEQ)
+);
+
+-- NATURALACCOUNT: Mapping/NaturalAccountMapping.vb
+CREATE TABLE NATURALACCOUNT (
+    NATURALACCTCD int NOT NULL,
+    NATURALACCTNAME varchar(50) NULL,
+    NORMALACCTBALCD varchar(1) NULL,
+    FINACCTTYPECD varchar(1) NULL,
+    AGENCYREQDIND varchar(1) NULL,
+    MANDATORYACCTIND varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (NATURALACCTCD)
+);
+
+-- REBATEACCOUNTTRANSACTION: Mapping/RebateAccountTransactionMapping.vb
+CREATE TABLE REBATEACCOUNTTRANSACTION (
+    ACCTTRANID int NOT NULL,
+    INVOICEID int NULL,
+    SUPPLIERID int NULL,
+    TRANTYPECD varchar(1) NULL,
+    TRANDT datetime NULL,
+    TRANAMT decimal(18,2) NULL,
+    REMARKS varchar(1000) NULL,
+    PRINTEDINVOICEID int NULL,
+    TRANREFERENCE varchar(15) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ACCTTRANID)
+);
+
+-- REBATEAGREEMENT: Mapping/DistributionItemMapping.vb
+CREATE TABLE REBATEAGREEMENT (
+    SUPPLIERID int NOT NULL,
+    AGREEMENTID int NOT NULL,
+    BASEFOODCATEGORYID varchar(1) NULL,
+    AGREEMENTTITLE varchar(120) NULL,
+    EFFECTIVEDT datetime NULL,
+    EXPIRATIONDT datetime NULL,
+    BILLTOADDRESS1 varchar(50) NULL,
+    BILLTOADDRESS2 varchar(50) NULL,
+    BILLTOCITY varchar(30) NULL,
+    BILLTOSTATECD varchar(2) NULL,
+    BILLTOZIPCODE varchar(9) NULL,
+    CONTACTSALUTATION varchar(5) NULL,
+    CONTACTFIRSTNAME varchar(20) NULL,
+    CONTACTLASTNAME varchar(25) NULL,
+    TELEPHONE varchar(20) NULL,
+    FAXNBR varchar(10) NULL,
+    CONTRACTBASISCD varchar(1) NULL,
+    ADJMETHODIND varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SUPPLIERID, AGREEMENTID)
+);
+
+-- REBATEAGREEMENTITEM: Mapping/RebateAgreementItemMapping.vb
+CREATE TABLE REBATEAGREEMENTITEM (
+    SUPPLIERID int NOT NULL,
+    AGREEMENTID int NOT NULL,
+    SCHEDULEID int NOT NULL,
+    PRODUCTID int NOT NULL,
+    REBATEPERUNIT decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID)
+);
+
+-- REBATEAGREEMENTITEMRX: Mapping/RebateAgreementItemRxMapping.vb
+CREATE TABLE REBATEAGREEMENTITEMRX (
+    SUPPLIERID int NOT NULL,
+    AGREEMENTID int NOT NULL,
+    SCHEDULEID int NOT NULL,
+    PRODUCTID int NOT NULL,
+    DISTRIBUTIONITEMID int NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, DISTRIBUTIONITEMID)
+);
+
+-- REBATEINVOICE: Mapping/DistributionItemMapping.vb
+CREATE TABLE REBATEINVOICE (
+    INVOICEID decimal(18,2) NOT NULL,
+    SUPPLIERID decimal(18,2) NULL,
+    INVOICEDT datetime NULL,
+    REDEEMEDYR decimal(18,2) NULL,
+    REDEEMEDMO decimal(18,2) NULL,
+    ADJTOINVOICEID decimal(18,2) NULL,
+    INVOICEUNITS decimal(18,2) NULL,
+    INVOICEAMT decimal(18,2) NULL,
+    INVOICEBEGINBAL decimal(18,2) NULL,
+    INVOICEENDBAL decimal(18,2) NULL,
+    NBRBREASTFED decimal(18,2) NULL,
+    NBRNONBREASTFED decimal(18,2) NULL,
+    EXPRESSMAILREF varchar(40) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (INVOICEID)
+);
+
+-- REBATEINVOICEITEM: Mapping/DistributionItemMapping.vb
+CREATE TABLE REBATEINVOICEITEM (
+    INVOICEID int NOT NULL,
+    INVOICESEQ int NOT NULL,
+    SUPPLIERID int NULL,
+    AGREEMENTID int NULL,
+    SCHEDULEID int NULL,
+    PRODUCTID int NULL,
+    ISSUEYR int NULL,
+    ISSUEMO int NULL,
+    REBATEPERUNIT decimal(18,2) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    UNITS decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (INVOICEID, INVOICESEQ)
+);
+
+-- REBATEMFCTRPRODUCT: Mapping/DistributionItemMapping.vb
+CREATE TABLE REBATEMFCTRPRODUCT (
+    SUPPLIERID int NOT NULL,
+    PRODUCTID int NOT NULL,
+    BASEFOODCATEGORYID varchar(1) NULL,
+    UOMCD varchar(3) NULL,
+    PRODUCTDESC varchar(100) NULL,
+    UPC varchar(30) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SUPPLIERID, PRODUCTID)
+);
+
+-- REBATESCHEDULE: Mapping/DistributionItemMapping.vb
+CREATE TABLE REBATESCHEDULE (
+    AGREEMENTID int NOT NULL,
+    SUPPLIERID int NOT NULL,
+    SCHEDULEID int NOT NULL,
+    ADJEFFECTIVEDT datetime NULL,
+    PRIMARY KEY (AGREEMENTID, SUPPLIERID, SCHEDULEID)
+);
+
+-- REBATESUPPLIER: Mapping/RebateSupplierMapping.vb
+CREATE TABLE REBATESUPPLIER (
+    SUPPLIERID int NOT NULL,
+    SUPPLIERNAME varchar(50) NULL,
+    ADDRESS1 varchar(50) NULL,
+    ADDRESS2 varchar(50) NULL,
+    CITY varchar(30) NULL,
+    STATECD varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    CONTACTSALUTATION varchar(5) NULL,
+    CONTACTFIRSTNAME varchar(20) NULL,
+    CONTACTLASTNAME varchar(25) NULL,
+    EMAILADDRESS varchar(25) NULL,
+    TELEPHONE varchar(20) NULL,
+    FAXNBR varchar(10) NULL,
+    FEDERALTAXID varchar(9) NULL,
+    STATUSCD varchar(2) NULL,
+    REMARKS varchar(1000) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SUPPLIERID)
+);
+
+-- STATEMENT: Mapping/StatementMapping.vb, 059_WICVendor/src/Mapping/StatementMapping.vb
+CREATE TABLE STATEMENT (
+    STMTID int NOT NULL,
+    STMTDESC varchar(50) NULL,
+    STMTTEMPLATENAME varchar(1000) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STMTID)
+);
+
+-- STATEMENTLINE: Mapping/StatementLineMapping.vb
+CREATE TABLE STATEMENTLINE (
+    STMTID int NOT NULL,
+    STMTPAGENBR int NOT NULL,
+    STMTROWID int NOT NULL,
+    STMTROWDESC varchar(100) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STMTID, STMTPAGENBR, STMTROWID)
+);
+
+-- STATEMENTLINEACCOUNT: Mapping/StatementLineAccountMapping.vb
+CREATE TABLE STATEMENTLINEACCOUNT (
+    STMTID int NOT NULL,
+    STMTPAGENBR int NOT NULL,
+    STMTROWID int NOT NULL,
+    FINACCTCD int NOT NULL,
+    NATURALACCTCD int NOT NULL,
+    MODIFYDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    PRIMARY KEY (STMTID, STMTPAGENBR, STMTROWID, FINACCTCD, NATURALACCTCD)
+);
+
+-- V_FI_REDEEMED (a view in the product; a table here): Mapping/FoodInstrumentsRedeemedMapping.vb
+CREATE TABLE V_FI_REDEEMED (
+    PARTICIPATIONDATE varchar(6) NULL,
+    SerialNo varchar(8) NULL,
+    PAIDDATE datetime NULL,
+    PAIDAMT decimal(18,2) NULL
+);
+
+-- V_JOURNAL_LIST (a view in the product; a table here): Mapping/JournalListItemMapping.vb
+CREATE TABLE V_JOURNAL_LIST (
+    AccountingYear int NULL,
+    AccountingPeriod int NULL,
+    JournalStatusCode varchar(1) NULL,
+    PostedDate datetime NULL,
+    ValueTypeCode varchar(2) NULL,
+    JournalType varchar(2) NULL,
+    JournalId int NULL,
+    JournalSeq int NULL,
+    TransactionDate datetime NULL,
+    TransactionDescription varchar(200) NULL,
+    TransactionAmount decimal(18,2) NULL,
+    DebitCredit varchar(1) NULL,
+    PostPeriod varchar(1) NULL,
+    FundName varchar(120) NULL,
+    FinancialAccountName varchar(50) NULL,
+    NaturalAccountName varchar(50) NULL,
+    AgencyName varchar(50) NULL,
+    CreateUserId varchar(10) NULL,
+    FundId int NULL,
+    FinancialAccountCode int NULL,
+    NaturalAccountCode int NULL,
+    AgencyId varchar(3) NULL
+);
+
+-- V_REBATE_PROJECTION (a view in the product; a table here): Mapping/DistributionItemMapping.vb
+CREATE TABLE V_REBATE_PROJECTION (
+    SUPPLIERID int NULL,
+    SUPPLIERNAME varchar(50) NULL,
+    BASEFOODCATEGORYID varchar(1) NULL,
+    MONTHOFREDEMPTION varchar(6) NULL,
+    ISSUEMONTH varchar(6) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    DESCRIPTION varchar(60) NULL,
+    FOODSUBCATEGORY varchar(60) NULL,
+    FORMULAFORMULATION varchar(271) NULL,
+    FORMULATYPE varchar(135) NULL,
+    PEERGROUP int NULL,
+    AVERAGEPRICE decimal(18,2) NULL,
+    ACTUALPRICE decimal(18,2) NULL,
+    ESTIMATEDUNITS int NULL,
+    REBATEPERUNIT decimal(18,2) NULL
+);
+
+-- V_REBATE_SUPPLIER_LIST (a view in the product; a table here): Mapping/DistributionItemMapping.vb
+CREATE TABLE V_REBATE_SUPPLIER_LIST (
+    SupplierId int NULL,
+    SupplierName varchar(50) NULL,
+    Address varchar(145) NULL,
+    Telephone varchar(20) NULL,
+    Status varchar(2) NULL,
+    EffectiveDate datetime NULL,
+    ExpirationDate datetime NULL
+);
+
+-- ======== 050_WICFoodInstruments
+
+-- BankExceptionHistory: Mapping/BankExceptionHistoryMapping.vb
+CREATE TABLE BankExceptionHistory (
+    BankExceptionHistoryID int NOT NULL,
+    ActionID varchar(8) NULL,
+    LOGID int NULL,
+    SERIALNO varchar(8) NULL,
+    SerialNoPostedTo varchar(8) NULL,
+    PAIDDATE datetime NULL,
+    PAIDAMT decimal(18,2) NULL,
+    REJECTIONDATE datetime NULL,
+    REJECTIONCODE varchar(2) NULL,
+    PRESENTMENTAMT decimal(18,2) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    ERRORMSGID varchar(10) NULL,
+    PROGRAMCODE varchar(1) NULL,
+    PAIDIND varchar(1) NULL,
+    REAPPLYIND varchar(1) NULL,
+    BankFileName varchar(50) NULL,
+    ConsignmentMachineId varchar(50) NULL,
+    ArchivedCREATEUSERID varchar(20) NULL,
+    ArchivedCREATEDTTM datetime NULL,
+    ArchivedMODIFYUSERID varchar(20) NULL,
+    ArchivedMODIFYDTTM datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    Active varchar(1) NULL,
+    PRIMARY KEY (BankExceptionHistoryID)
+);
+
+-- BASEFOODCATEGORY: Mapping/BaseFoodCategoryMapping.vb
+CREATE TABLE BASEFOODCATEGORY (
+    BASEFOODCATEGORYID varchar(1) NOT NULL,
+    DESCRIPTION varchar(30) NULL,
+    SORTVALUE int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (BASEFOODCATEGORYID)
+);
+
+-- BaseFoodCategoryLimits: Mapping/BaseFoodCategoryLimitsMapping.vb
+CREATE TABLE BaseFoodCategoryLimits (
+    WICSTATUS varchar(1) NOT NULL,
+    AGECATEGORYID varchar(1) NOT NULL,
+    BASEFOODCATEGORYID varchar(1) NOT NULL,
+    BREASTFEEDINGAMOUNT varchar(1) NOT NULL,
+    Multiples varchar(1) NOT NULL,
+    InitialQty decimal(18,2) NULL,
+    MinQty decimal(18,2) NULL,
+    MaxQty decimal(18,2) NULL,
+    MaxRX decimal(18,2) NULL,
+    MaxFPIII decimal(18,2) NULL,
+    MaxQtyOnCheck decimal(18,2) NULL,
+    IncrementQty decimal(18,2) NULL,
+    RetailPkgQty decimal(18,2) NULL,
+    Distribution varchar(1) NULL,
+    Active varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples)
+);
+
+-- BASEFOODCOMBINATIONMAXIMUM: Mapping/BaseMappings.vb
+CREATE TABLE BASEFOODCOMBINATIONMAXIMUM (
+    WICSTATUS varchar(1) NOT NULL,
+    AGECATEGORYID varchar(1) NOT NULL,
+    BASEFOODCATEGORYID varchar(1) NOT NULL,
+    BASEFOODCATEGORYID2 varchar(1) NOT NULL,
+    AMOUNTBREASTFEEDING varchar(1) NOT NULL,
+    DESCRIPTION varchar(60) NULL,
+    INITIALCOMBINEDUNITS decimal(18,2) NULL,
+    MAXIMUMCOMBINEDUNITS decimal(18,2) NULL,
+    MAXIMUMCOMBINEDUNITSENHANCED decimal(18,2) NULL,
+    UNITOFMEASURE varchar(3) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BASEFOODCATEGORYID2, AMOUNTBREASTFEEDING)
+);
+
+-- BatchIssue: Mapping/BaseMappings.vb
+CREATE TABLE BatchIssue (
+    BatchIssueID int NOT NULL,
+    IssueDate datetime NULL,
+    IssuedBy varchar(50) NULL,
+    NumberOfChecks int NULL,
+    AgencyId varchar(3) NULL,
+    ServiceSiteId varchar(3) NULL,
+    VoidedDate datetime NULL,
+    VoidedUser varchar(50) NULL,
+    VoidedReason varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDttm datetime NULL,
+    PRIMARY KEY (BatchIssueID)
+);
+
+-- BatchIssueDetail: Mapping/BaseMappings.vb
+CREATE TABLE BatchIssueDetail (
+    BatchIssueID int NOT NULL,
+    FoodInstrumentSetID int NOT NULL,
+    ReceivedDate datetime NULL,
+    AddedDttm datetime NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDttm datetime NULL,
+    PRIMARY KEY (BatchIssueID, FoodInstrumentSetID)
+);
+
+-- BatchIssueError: Mapping/BaseMappings.vb
+CREATE TABLE BatchIssueError (
+    BatchIssueID int NOT NULL,
+    StateWicID varchar(8) NOT NULL,
+    ErrorTxt varchar(255) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDttm datetime NULL,
+    PRIMARY KEY (BatchIssueID, StateWicID)
+);
+
+-- CERTCONTACT: Mapping/CertificationMapping.vb, 055_WICParticipant/src/Mapping/CertRiskFactorListItemMapping.vb, 055_WICParticipant/src/Mapping/CertificationMapping.vb
+CREATE TABLE CERTCONTACT (
+    CERTIFICATIONID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    CERTSTARTDATE datetime NULL,
+    CERTEFFECTIVEDATE datetime NULL,
+    CERTENDDATE datetime NULL,
+    CERTTERMDATE datetime NULL,
+    CERTINELIGIBLEDATE datetime NULL,
+    CERTASSIGNEDPRIORITY varchar(1) NULL,
+    CERTASSIGNEDSUBPRIORITY varchar(1) NULL,
+    CREATEDTTM datetime NULL,
+    PREGNANCYID int NULL,
+    POSTPARTUMID int NULL,
+    CERTTERMREASON varchar(1) NULL,
+    VOCDOCUMENT varchar(1) NULL,
+    CERTINELIGIBLEREASON varchar(1) NULL,
+    AGENCYID varchar(3) NULL,
+    MANUALCERT varchar(1) NULL,
+    MANUALCERTREASON varchar(2) NULL,
+    CERTWICSTATUS varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    SERVICESITEID varchar(3) NULL,
+    MANUALCHECKSISSUED varchar(1) NULL,
+    PHYSICALLYPRESENT varchar(1) NULL,
+    CDCREPORTEDDT datetime NULL,
+    REASONNOTPRESENT varchar(2) NULL,
+    RIGHTSESIGNID int NULL,
+    TERMINATIONNOTICE varchar(1) NULL,
+    HIGHRISK varchar(1) NULL,
+    ADDSETID int NULL,
+    VOCCOUNT int NULL,
+    OLDRESIDENCYPROOF varchar(2) NULL,
+    OLDRESIDENCYVERIFIEDDATE datetime NULL,
+    OLDIDENTIFICATIONPROOF varchar(2) NULL,
+    RESOLVEHIGHRISK varchar(1) NULL,
+    PRIMARY KEY (CERTIFICATIONID)
+);
+
+-- COMPLIANCEBUYFI: Mapping/BaseMappings.vb, 059_WICVendor/src/Mapping/ComplianceBuyListItemMapping.vb
+CREATE TABLE COMPLIANCEBUYFI (
+    COMPLIANCEBUYFIID int NOT NULL,
+    COMPLIANCEBUYID int NULL,
+    FoodInstrumentId int NULL,
+    VENDORID varchar(6) NULL,
+    PROGRAMCODE varchar(1) NULL,
+    DeliverySystemType varchar(8) NULL,
+    SerialNo varchar(20) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    EducationalBuy varchar(1) NULL,
+    PRIMARY KEY (COMPLIANCEBUYFIID)
+);
+
+-- DEFAULTFOODITEM: Mapping/BaseMappings.vb
+CREATE TABLE DEFAULTFOODITEM (
+    WICSTATUS varchar(1) NOT NULL,
+    AGECATEGORYID varchar(1) NOT NULL,
+    BASEFOODCATEGORYID varchar(1) NOT NULL,
+    FOODITEMID int NOT NULL,
+    EFFECTIVEDATE datetime NULL,
+    EXPIRATIONDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, FOODITEMID)
+);
+
+-- EbtAuthorizedUpc: Mapping/UpcMapping.vb
+CREATE TABLE EbtAuthorizedUpc (
+    UpcCd varchar(20) NOT NULL,
+    StateCd varchar(2) NOT NULL,
+    UpcDESCRIPTION varchar(40) NULL,
+    UnitOfMeasureCd varchar(6) NULL,
+    UpcPackageSizeUnits decimal(18,2) NULL,
+    Quantity decimal(18,2) NULL,
+    Allowable varchar(1) NULL,
+    StartDate datetime NULL,
+    EndDate datetime NULL,
+    PLUInd varchar(1) NULL,
+    DistributionItemID int NULL,
+    FOODCATEGORYCD varchar(2) NULL,
+    FOODSUBCATEGORYCD varchar(3) NULL,
+    BENEFITUNIT varchar(255) NULL,
+    ITEMPRICE decimal(18,2) NULL,
+    PRICETYPE varchar(255) NULL,
+    CARDACCEPTORIDENTIFICATIONCODE varchar(255) NULL,
+    PURCHASEINDICATOR int NULL,
+    UPCPLUDATALENGTH varchar(255) NULL,
+    REBATEITEM varchar(255) NULL,
+    SHORTPRODUCTDESCRIPTION varchar(255) NULL,
+    PRODUCTSTATUS varchar(255) NULL,
+    PRESCRIPTIONREQUIRED varchar(1) NULL,
+    MANUALAUTHORIZATIONFLAG varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    IncludeInInventoryAudit varchar(1) NULL,
+    MARCalcMethod varchar(255) NULL,
+    PRIMARY KEY (UpcCd, StateCd)
+);
+
+-- EBTISSUANCECROSSREF: Mapping/EBTIssuanceCrossRefMapping.vb
+CREATE TABLE EBTISSUANCECROSSREF (
+    EBTISSUANCENBR int NOT NULL,
+    FOODINSTRUMENTSETID int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EBTISSUANCENBR)
+);
+
+-- EDUCATIONCONTACT: Mapping/EducationContactMapping.vb, 055_WICParticipant/src/Mapping/EducationContactMapping.vb
+CREATE TABLE EDUCATIONCONTACT (
+    STATEWICID varchar(8) NOT NULL,
+    CONTACTDATE datetime NOT NULL,
+    CONTACTMETHOD varchar(1) NOT NULL,
+    CONTACTTYPE varchar(1) NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    WICSTATUS varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    NOSHOW varchar(1) NULL,
+    REFUSED varchar(1) NULL,
+    PRIMARY KEY (STATEWICID, CONTACTDATE, CONTACTMETHOD, CONTACTTYPE)
+);
+
+-- FOODDISTRIBUTIONITEM: Mapping/FoodDistributionItemMapping.vb
+CREATE TABLE FOODDISTRIBUTIONITEM (
+    DISTRIBUTIONITEMID int NOT NULL,
+    DESCRIPTION varchar(60) NULL,
+    ACTIVE varchar(1) NULL,
+    BASEFOODCATEGORYID varchar(255) NULL,
+    FOODCATEGORYCD varchar(2) NULL,
+    FOODSUBCATEGORYCD varchar(3) NULL,
+    EBTCATSUBCATUNITCONVERSION decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    IncludeInInventoryAudit varchar(1) NULL,
+    AllowDirectShip varchar(1) NULL,
+    DSPrice decimal(18,2) NULL,
+    AllowServiceSiteRedemption varchar(1) NULL,
+    ServiceSiteRedemptionPrice decimal(18,2) NULL,
+    PRIMARY KEY (DISTRIBUTIONITEMID)
+);
+
+-- FOODDISTRIBUTIONITEMPRICEMULTIPLIER: Mapping/FoodDistributionItemMultiplierMapping.vb
+CREATE TABLE FOODDISTRIBUTIONITEMPRICEMULTIPLIER (
+    DISTRIBUTIONITEMID int NOT NULL,
+    CHILDDISTRIBUTIONITEMID int NOT NULL,
+    MULTIPLIER float NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DISTRIBUTIONITEMID, CHILDDISTRIBUTIONITEMID, MULTIPLIER)
+);
+
+-- FOODINSTRUMENT: Mapping/FoodInstrumentMapping.vb
+CREATE TABLE FOODINSTRUMENT (
+    FOODINSTRUMENTID int NOT NULL,
+    FOODINSTRUMENTSETID int NULL,
+    PROGRAMCODE varchar(1) NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    SERIALNO varchar(8) NULL,
+    ISSUEDCODE varchar(1) NULL,
+    REBATE varchar(1) NULL,
+    PHARMACYALLOWED varchar(1) NULL,
+    VOIDEDDATE datetime NULL,
+    VOIDREASON varchar(1) NULL,
+    REPORTEDSTOLENDATE datetime NULL,
+    REPORTEDLOSTDATE datetime NULL,
+    EXPIRATIONDATE datetime NULL,
+    STAFFIDVOIDSTOLEN varchar(10) NULL,
+    FOODINSTRUMENTTYPE varchar(5) NULL,
+    OBLIGATIONAMT decimal(18,2) NULL,
+    PRESENTMENTAMT decimal(18,2) NULL,
+    PAIDAMT decimal(18,2) NULL,
+    PAIDDATE datetime NULL,
+    REJECTED varchar(1) NULL,
+    RECONCILED varchar(1) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    VENDORID varchar(6) NULL,
+    PEERGROUP int NULL,
+    FOODINSTRUMENTESIGNID int NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRINTEDAMOUNT decimal(18,2) NULL,
+    BankFileName varchar(50) NULL,
+    ShipTo varchar(1) NULL,
+    ShipToAddress varchar(50) NULL,
+    ShipToCity varchar(30) NULL,
+    ShipToStateCD varchar(2) NULL,
+    ShipToZIPCode varchar(9) NULL,
+    Reprint varchar(1) NULL,
+    PRIMARY KEY (FOODINSTRUMENTID)
+);
+
+-- FOODINSTRUMENTESIGN: Mapping/FoodInstrumentSignatureMapping.vb
+CREATE TABLE FOODINSTRUMENTESIGN (
+    FOODINSTRUMENTESIGNID int NOT NULL,
+    SIGNEDDTTM datetime NULL,
+    CSIGNATURE text NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTESIGNID)
+);
+
+-- FOODINSTRUMENTITEM: Mapping/FoodInstrumentItemMapping.vb
+CREATE TABLE FOODINSTRUMENTITEM (
+    FOODINSTRUMENTID int NOT NULL,
+    DISTRIBUTIONITEMID int NOT NULL,
+    ITEMQUANTITY decimal(18,2) NULL,
+    FOODITEMID int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTID, DISTRIBUTIONITEMID)
+);
+
+-- FOODINSTRUMENTITEMDETAIL: Mapping/FoodInstrumentItemDetailMapping.vb
+CREATE TABLE FOODINSTRUMENTITEMDETAIL (
+    DETAILITEMID int NOT NULL,
+    FOODINSTRUMENTID int NULL,
+    FOODCATEGORYCD varchar(2) NULL,
+    FOODSUBCATEGORYCD varchar(2) NULL,
+    DISTRIBUTIONITEMID int NOT NULL,
+    ITEMQUANTITY decimal(18,2) NULL,
+    TRANSACTIONTYPEID varchar(10) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    HOUSEHOLDCHANGEEBTID int NOT NULL,
+    FOODINSTRUMENTSETID int NOT NULL,
+    FILENAME varchar(15) NULL,
+    PRIMARY KEY (DETAILITEMID, DISTRIBUTIONITEMID, HOUSEHOLDCHANGEEBTID, FOODINSTRUMENTSETID)
+);
+
+-- FOODINSTRUMENTPRINT: Mapping/FoodInstrumentPrintMapping.vb
+CREATE TABLE FOODINSTRUMENTPRINT (
+    FOODINSTRUMENTPRINTID int NOT NULL,
+    FOODINSTRUMENTID int NULL,
+    PRINTREASON varchar(2) NULL,
+    MACHINEID varchar(100) NULL,
+    USERID varchar(20) NULL,
+    SERIALNO int NULL,
+    BANKTRANSITNUMBER varchar(25) NULL,
+    ACCOUNTNUMBER varchar(25) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTPRINTID)
+);
+
+-- FOODINSTRUMENTREJECTION: Mapping/FoodInstrumentRejectionMapping.vb
+CREATE TABLE FOODINSTRUMENTREJECTION (
+    FOODINSTRUMENTID int NOT NULL,
+    REJECTIONDATE datetime NOT NULL,
+    REJECTIONCODE varchar(2) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTID, REJECTIONDATE, REJECTIONCODE)
+);
+
+-- FOODINSTRUMENTSET: Mapping/FoodInstrumentSetMapping.vb
+CREATE TABLE FOODINSTRUMENTSET (
+    FOODINSTRUMENTSETID int NOT NULL,
+    STATEWICID varchar(9) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    WICSTATUS varchar(2) NULL,
+    ISSUEDDATE datetime NULL,
+    PARTICIPATIONDATE varchar(255) NULL,
+    FIRSTUSEDATE datetime NULL,
+    LASTUSEDATE datetime NULL,
+    PACKAGESIZE varchar(1) NULL,
+    OVERRIDEREASON varchar(1) NULL,
+    COMPLIANCEBUY varchar(1) NULL,
+    MAILED varchar(1) NULL,
+    PRIORITY varchar(1) NULL,
+    SUBPRIORITY varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    AMOUNTBREASTFED varchar(1) NULL,
+    PRINTEDFDTU datetime NULL,
+    CycleAdjust varchar(1) NULL,
+    Added varchar(1) NULL,
+    Replacement varchar(1) NULL,
+    PRIMARY KEY (FOODINSTRUMENTSETID)
+);
+
+-- FOODINSTRUMENTTYPE: Mapping/FoodInstrumentTypeMapping.vb
+CREATE TABLE FOODINSTRUMENTTYPE (
+    FOODINSTRUMENTTYPE varchar(5) NOT NULL,
+    LOWVAR varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTTYPE)
+);
+
+-- FOODINSTRUMENTTYPEITEM: Mapping/FoodInstrumentTypeItemMapping.vb
+CREATE TABLE FOODINSTRUMENTTYPEITEM (
+    FOODINSTRUMENTTYPE varchar(5) NOT NULL,
+    DISTRIBUTIONITEMID int NOT NULL,
+    QUANTITY decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID)
+);
+
+-- FOODINSTRUMENTTYPEWICSTATUS: Mapping/FoodInstrumentTypeWicStatusMapping.vb
+CREATE TABLE FOODINSTRUMENTTYPEWICSTATUS (
+    FOODINSTRUMENTTYPE varchar(5) NOT NULL,
+    WICSTATUS varchar(1) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTTYPE, WICSTATUS)
+);
+
+-- FOODITEM: Mapping/FoodItemMapping.vb
+CREATE TABLE FOODITEM (
+    FOODITEMID int NOT NULL,
+    BASEFOODCATEGORYID varchar(1) NULL,
+    DESCRIPTION varchar(60) NULL,
+    ACTIVE varchar(1) NULL,
+    EFFECTIVEDATE datetime NULL,
+    EXPIRATIONDATE datetime NULL,
+    ISPACK varchar(1) NULL,
+    NUMBERINPACK int NULL,
+    UNITOFMEASURE varchar(3) NULL,
+    CONTAINERFORMULATIONUNITS decimal(18,2) NULL,
+    FORMULAYIELD decimal(18,2) NULL,
+    DISTRIBUTIONRULE varchar(1) NULL,
+    CHECKNUMBER varchar(10) NULL,
+    REBATECONTRACT varchar(1) NULL,
+    PRORATE varchar(1) NULL,
+    MinimumProrateQtyEnabled varchar(1) NULL,
+    MinimumProrateQty decimal(18,2) NULL,
+    ProrationRule varchar(1) NULL,
+    REQUIRESMEDICALRX varchar(1) NULL,
+    MILKSUBSTITUTIONTYPE varchar(2) NULL,
+    ISENHBFONLY varchar(1) NULL,
+    SortOrder int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODITEMID)
+);
+
+-- FOODITEMFORMULA: Mapping/FoodItemFormulaMapping.vb
+CREATE TABLE FOODITEMFORMULA (
+    FOODITEMFORMULAID int NOT NULL,
+    FOODITEMID int NULL,
+    FORMULATYPE varchar(1) NULL,
+    FORMULATIONBASE varchar(1) NULL,
+    FORMULATIONFORMAT varchar(1) NULL,
+    CLASSIFICATION varchar(1) NULL,
+    SOURCECD varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODITEMFORMULAID)
+);
+
+-- FoodItemLimits: Mapping/FoodItemLimitsMapping.vb
+CREATE TABLE FoodItemLimits (
+    FoodItemID int NOT NULL,
+    WICSTATUS varchar(1) NOT NULL,
+    AGECATEGORYID varchar(1) NOT NULL,
+    BREASTFEEDINGAMOUNT varchar(1) NOT NULL,
+    Multiples varchar(1) NOT NULL,
+    InitialQty decimal(18,2) NULL,
+    MinQty decimal(18,2) NULL,
+    MaxQty decimal(18,2) NULL,
+    MaxRX decimal(18,2) NULL,
+    MaxFPIII decimal(18,2) NULL,
+    MaxQtyOnCheck decimal(18,2) NULL,
+    IncrementQty decimal(18,2) NULL,
+    RetailPkgQty decimal(18,2) NULL,
+    Distribution varchar(1) NULL,
+    Active varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FoodItemID, WICSTATUS, AGECATEGORYID, BREASTFEEDINGAMOUNT, Multiples)
+);
+
+-- FOODPACKAGE: Mapping/FoodPackageMapping.vb
+CREATE TABLE FOODPACKAGE (
+    FOODPACKAGEID int NOT NULL,
+    DESCRIPTION varchar(30) NULL,
+    WICSTATUS varchar(1) NULL,
+    AGECATEGORYID varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODPACKAGEID)
+);
+
+-- FOODPACKAGEBASEFOODCAT: Mapping/FoodPackageBaseFoodCategoryMapping.vb
+CREATE TABLE FOODPACKAGEBASEFOODCAT (
+    FOODPACKAGEID int NOT NULL,
+    BASEFOODCATEGORYID varchar(1) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODPACKAGEID, BASEFOODCATEGORYID)
+);
+
+-- FOODPACKAGEITEM: Mapping/FoodPackageItemMapping.vb
+CREATE TABLE FOODPACKAGEITEM (
+    FOODPACKAGEITEMID int NOT NULL,
+    FOODPACKAGEID int NULL,
+    BASEFOODCATEGORYID varchar(1) NULL,
+    FOODITEMID int NULL,
+    SUGGESTEDQUANTITY decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODPACKAGEITEMID)
+);
+
+-- FOODPRESCRIPTION: Mapping/FoodPrescriptionMapping.vb
+CREATE TABLE FOODPRESCRIPTION (
+    STATEWICID varchar(8) NOT NULL,
+    PRESCRIPTIONDATE datetime NOT NULL,
+    ENHBFITEMSADDED varchar(1) NULL,
+    WICSTATUS varchar(1) NULL,
+    FOODPRESCRIPTIONTYPEID int NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, PRESCRIPTIONDATE)
+);
+
+-- FOODPRESCRIPTIONITEM: Mapping/FoodPrescriptionItemMapping.vb
+CREATE TABLE FOODPRESCRIPTIONITEM (
+    STATEWICID varchar(8) NOT NULL,
+    PRESCRIPTIONDATE datetime NOT NULL,
+    FOODITEMID int NOT NULL,
+    ITEMQUANTITY decimal(18,2) NULL,
+    SPECIALRXSTART datetime NULL,
+    SPECIALRXEND datetime NULL,
+    VERBALIND varchar(1) NULL,
+    PHYSICIANNAME varchar(10) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, PRESCRIPTIONDATE, FOODITEMID)
+);
+
+-- FOODPRESCRIPTIONITEMREASON: Mapping/FoodPrescriptionItemReasonMapping.vb
+CREATE TABLE FOODPRESCRIPTIONITEMREASON (
+    STATEWICID varchar(8) NOT NULL,
+    PRESCRIPTIONDATE datetime NOT NULL,
+    FOODITEMID int NOT NULL,
+    REASONCODE varchar(2) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, REASONCODE)
+);
+
+-- FOODPRESCRIPTIONTYPE: Mapping/FoodPrescriptionTypeMapping.vb
+CREATE TABLE FOODPRESCRIPTIONTYPE (
+    FOODPRESCRIPTIONTYPEID int NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODPRESCRIPTIONTYPEID)
+);
+
+-- FOODPRESCRIPTIONTYPEITEM: Mapping/FoodPrescriptionTypeItemMapping.vb
+CREATE TABLE FOODPRESCRIPTIONTYPEITEM (
+    FOODPRESCRIPTIONTYPEID int NOT NULL,
+    FOODITEMID int NOT NULL,
+    QUANTITY decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODPRESCRIPTIONTYPEID, FOODITEMID)
+);
+
+-- INVALIDBFCCOMBO: Mapping/FormulaItemMapping.vb
+CREATE TABLE INVALIDBFCCOMBO (
+    BASEFOODCATEGORYID varchar(1) NOT NULL,
+    OTHERBASEFOODCATEGORYID varchar(30) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (BASEFOODCATEGORYID)
+);
+
+-- ITEMPURCHASESIZE: Mapping/ItemPurchaseSizeMapping.vb
+CREATE TABLE ITEMPURCHASESIZE (
+    ITEMPURCHASESIZEID int NOT NULL,
+    FOODITEMID int NULL,
+    DISTRIBUTIONITEMID int NULL,
+    QUANTITY decimal(18,2) NULL,
+    LINKAGETYPE varchar(1) NULL,
+    LINKEDDISTRIBUTIONITEMID int NULL,
+    CONVERSIONFACTOR decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ITEMPURCHASESIZEID)
+);
+
+-- MEMBER: Mapping/MemberMapping.vb, 055_WICParticipant/src/Mapping/MemberMapping.vb
+CREATE TABLE MEMBER (
+    STATEWICID varchar(8) NOT NULL,
+    MEDICALHOMEID int NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    APPLICATIONDATE datetime NULL,
+    LASTNAME varchar(25) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    DATEOFBIRTH datetime NULL,
+    GENDER varchar(1) NULL,
+    RACEETHNICITY varchar(3) NULL,
+    MOTHERFIRSTNAME varchar(20) NULL,
+    MOTHERMIDDLEINITIAL varchar(1) NULL,
+    MOTHERLASTNAME varchar(25) NULL,
+    RESIDENCYPROOF varchar(2) NULL,
+    IDENTIFICATIONPROOF varchar(2) NULL,
+    DISABILITY varchar(1) NULL,
+    HARDSHIP1 varchar(1) NULL,
+    HARDSHIP2 varchar(1) NULL,
+    HARDSHIP3 varchar(1) NULL,
+    HARDSHIP4 varchar(1) NULL,
+    HARDSHIP5 varchar(1) NULL,
+    HARDSHIP6 varchar(1) NULL,
+    INSURANCETYPE varchar(1) NULL,
+    MEDICALHOMETYPE varchar(10) NULL,
+    ISSUANCEFREQUENCY varchar(1) NULL,
+    FOLLOWUPFREQUENCY varchar(1) NULL,
+    FOLLOWUPMETHOD varchar(1) NULL,
+    FOLLOWUPTYPE varchar(1) NULL,
+    FOLLOWUPTOPIC int NULL,
+    HIGHRISK varchar(1) NULL,
+    TERMINATED varchar(1) NULL,
+    TERMINATEDDATE datetime NULL,
+    WICSTATUS varchar(1) NULL,
+    MEDICAID varchar(1) NULL,
+    SSN varchar(9) NULL,
+    CATEGORICALINELIGIBILITYDATE datetime NULL,
+    ONPREMISESDTTM datetime NULL,
+    WAITLISTBEGINDATE datetime NULL,
+    WAITLISTENDDATE datetime NULL,
+    WAITLISTNOTICEQUEUED varchar(1) NULL,
+    REINSTATENOTICEQUEUED varchar(1) NULL,
+    TRANSFERPENDING varchar(1) NULL,
+    VOCDOCUMENT varchar(1) NULL,
+    VALIDCERTIFICATION varchar(1) NULL,
+    CERTSTARTDATE datetime NULL,
+    CERTIFICATIONDUEDATE datetime NULL,
+    NPNOTICEPRINTED varchar(1) NULL,
+    STATEFMELIGIBILITY varchar(1) NULL,
+    QUEUEDINELIGIBILITYDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    LASTFMCHECKLDTU datetime NULL,
+    LASTCHECKLDTU datetime NULL,
+    QUEUEDINELIGIBILITYNOTICE varchar(1) NULL,
+    PRINTVOTERFORM varchar(1) NULL,
+    CERTIFICATIONID int NULL,
+    PENDINGCERTIFICATIONID int NULL,
+    FIXEDLOCATIONID int NULL,
+    TRIBE varchar(2) NULL,
+    USERID varchar(20) NULL,
+    PRESCREENINGCOMMENTS varchar(200) NULL,
+    EXTERNALID varchar(30) NULL,
+    FOODPACKAGEIIIVERIFIEDDATE datetime NULL,
+    RESIDENCYVERIFIEDDATE datetime NULL,
+    MEDICAIDID varchar(16) NULL,
+    MedicalClinicID int NULL,
+    MedicalProviderID int NULL,
+    PENDINGPROOFBENEFITISSUED varchar(1) NULL,
+    FOSTERPARENTS varchar(1) NULL,
+    BatchIssuance varchar(1) NULL,
+    PRIMARY KEY (STATEWICID)
+);
+
+-- MILKSUBSTITUTIONTYPE: Mapping/MilkSubstitutionTypeMapping.vb
+CREATE TABLE MILKSUBSTITUTIONTYPE (
+    MILKSUBSTITUTIONTYPE varchar(2) NOT NULL,
+    DESCRIPTION varchar(60) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    QtsConversionFactor decimal(18,2) NULL,
+    PRIMARY KEY (MILKSUBSTITUTIONTYPE)
+);
+
+-- PEERGROUPFOODINSTTYPEPRICE: Mapping/PeerGroupFoodInstrumentPriceItemMapping.vb, 059_WICVendor/src/Mapping/PeerGroupFoodInstrumentPriceItemMapping.vb
+CREATE TABLE PEERGROUPFOODINSTTYPEPRICE (
+    FOODINSTRUMENTTYPE varchar(5) NOT NULL,
+    PEERGROUP int NOT NULL,
+    AVGPRICE decimal(18,2) NULL,
+    PRICE decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    EFFECTIVEPRICEDATE datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTTYPE, PEERGROUP)
+);
+
+-- PEERGROUPFOODITEM: Mapping/PeerGroupFoodItemMapping.vb, 059_WICVendor/src/Mapping/PeerGroupFoodItemMapping.vb
+CREATE TABLE PEERGROUPFOODITEM (
+    PEERGROUP int NOT NULL,
+    DISTRIBUTIONITEMID int NOT NULL,
+    AVERAGEPRICE decimal(18,2) NULL,
+    OVERRIDEPRICE decimal(18,2) NULL,
+    MAXPRICE decimal(18,2) NULL,
+    FOODBASKET varchar(1) NULL,
+    FOODBASKETQTY int NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PEERGROUP, DISTRIBUTIONITEMID)
+);
+
+-- POSTPARTUMINFANT: Mapping/PostPartumInfantMapping.vb, 055_WICParticipant/src/Mapping/PostPartumInfantMapping.vb
+CREATE TABLE POSTPARTUMINFANT (
+    POSTPARTUMID int NOT NULL,
+    INFANTNUMBER int NOT NULL,
+    BFVERIFIEDDATE datetime NULL,
+    SUPPFEEDBEGANDATE datetime NULL,
+    GENDER varchar(1) NULL,
+    STATUSPPVISIT varchar(1) NULL,
+    WEIGHTPOUNDS int NULL,
+    WEIGHTOUNCES int NULL,
+    LENGTHINCHES int NULL,
+    LENGTHEIGHTHS int NULL,
+    EVERBREASTFED varchar(1) NULL,
+    CURRENTLYBREASTFED varchar(1) NULL,
+    AMOUNTBREASTFEEDING varchar(1) NULL,
+    BREASTFEEDINGEND datetime NULL,
+    BREASTFEEDINGBEGAN datetime NULL,
+    AGEINTROFORMULA varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    STATEWICID varchar(8) NULL,
+    FOSTERCAREINFANT varchar(1) NULL,
+    PRIMARY KEY (POSTPARTUMID, INFANTNUMBER)
+);
+
+-- RiskFactorAssociation: Mapping/RiskFactorAssociationMapping.vb
+CREATE TABLE RiskFactorAssociation (
+    FoodItemID int NOT NULL,
+    RiskFactorID varchar(6) NOT NULL,
+    WICSTATUS varchar(1) NOT NULL,
+    AGECATEGORYID varchar(1) NOT NULL,
+    BREASTFEEDINGAMOUNT varchar(1) NOT NULL,
+    Multiples varchar(1) NOT NULL,
+    RiskFactorAssociationRule varchar(25) NOT NULL,
+    InitialQty decimal(18,2) NULL,
+    MinQty decimal(18,2) NULL,
+    MaxQty decimal(18,2) NULL,
+    MaxRX decimal(18,2) NULL,
+    MaxFPIII decimal(18,2) NULL,
+    MaxQtyOnCheck decimal(18,2) NULL,
+    IncrementQty decimal(18,2) NULL,
+    RetailPkgQty decimal(18,2) NULL,
+    Distribution varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FoodItemID, RiskFactorID, WICSTATUS, AGECATEGORYID, BREASTFEEDINGAMOUNT, Multiples, RiskFactorAssociationRule)
+);
+
+-- ServiceSiteRedemptionLog: Mapping/ServiceSiteRedemptionMapping.vb
+CREATE TABLE ServiceSiteRedemptionLog (
+    Id int NOT NULL,
+    HouseholdId int NULL,
+    StateWicId varchar(255) NULL,
+    FoodInstrumentId int NULL,
+    FoodInstrumentSetId int NULL,
+    DistributionItemId int NULL,
+    FoodItemId int NULL,
+    FoodItemCategory varchar(2) NULL,
+    FoodItemSubcategory varchar(3) NULL,
+    Description varchar(255) NULL,
+    UPC varchar(20) NULL,
+    UPCPackageSizeUnits decimal(18,2) NULL,
+    Quantity decimal(18,2) NULL,
+    ClaimAmount decimal(18,2) NULL,
+    PaidAmount decimal(18,2) NULL,
+    TransactionTypeId int NULL,
+    Note varchar(255) NULL,
+    AgencyId varchar(3) NULL,
+    ServiceSiteId varchar(3) NULL,
+    IssuanceNumber int NULL,
+    FoodInstrumentItemRedeemedId int NULL,
+    FoodInstrumentItemRedeemed_AggregatedId int NULL,
+    CreateUserId varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserId varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (Id)
+);
+
+-- V_DIRECTSHIPMENT_ORDER_NOTIFICATIONS (a view in the product; a table here): Mapping/BaseMappings.vb, 055_WICParticipant/src/Mapping/DirectShipmentNotificationItemMapping.vb
+CREATE TABLE V_DIRECTSHIPMENT_ORDER_NOTIFICATIONS (
+    StateWicID varchar(8) NULL,
+    IssuedDate datetime NULL,
+    DeliverySystemType varchar(1) NULL,
+    ParticipantFirstName varchar(20) NULL,
+    ParticipantMiddleName varchar(1) NULL,
+    ParticipantLastName varchar(25) NULL,
+    ParticipantPhone varchar(10) NULL,
+    ShipToAddress varchar(50) NULL,
+    ShipToAddress2 varchar(50) NULL,
+    ShipToCity varchar(30) NULL,
+    ShipToStateCD varchar(2) NULL,
+    ShipToZIPCode varchar(10) NULL,
+    SerialNumber varchar(8) NULL,
+    ItemID varchar(11) NULL,
+    ItemDescription varchar(60) NULL,
+    ItemQuantity varchar(50) NULL,
+    PrintOrder varchar(1) NULL,
+    PrintReceipt varchar(1) NULL
+);
+
+-- v_DirectShippedItems (a view in the product; a table here): Mapping/BaseMappings.vb
+CREATE TABLE v_DirectShippedItems (
+    FOODINSTRUMENTID int NULL,
+    STATEWICID varchar(8) NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    LASTNAME varchar(25) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    SERIALNO varchar(8) NULL,
+    FirstUseDate datetime NULL,
+    PAIDAMT decimal(18,2) NULL,
+    PAIDDATE datetime NULL,
+    ISSUEDDATE datetime NULL,
+    ITEMQUANTITY int NULL,
+    DESCRIPTION varchar(60) NULL
+);
+
+-- V_EBTFoodInstruments (a view in the product; a table here): Mapping/EBTFoodSetMapping.vb
+CREATE TABLE V_EBTFoodInstruments (
+    EBTISSUANCENBR int NULL,
+    FOODINSTRUMENTSETID int NOT NULL,
+    FOODINSTRUMENTID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    ITEMQUANTITY decimal(18,2) NULL,
+    FOODITEMID int NULL,
+    ConversionQty int NULL,
+    LINKAGETYPE varchar(1) NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    LINKEDDISTRIBUTIONITEMID int NULL,
+    CONVERSIONFACTOR int NULL,
+    BASEFOODCATEGORYID varchar(1) NULL,
+    DESCRIPTION varchar(60) NULL,
+    CONTAINERFORMULATIONUNITS int NULL,
+    FORMULAYIELD int NULL,
+    FOODCATEGORYCD varchar(2) NULL,
+    FOODSUBCATEGORYCD varchar(3) NULL,
+    EBTCATSUBCATUNITCONVERSION int NULL,
+    FIRSTUSEDATE datetime NULL,
+    LASTUSEDATE datetime NULL,
+    PrescriptionDate datetime NULL,
+    RxWICStatus varchar(1) NULL,
+    FOODSUBCATDESCRIPTION varchar(50) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    SERIALNO varchar(20) NULL,
+    SumQty decimal(18,2) NULL,
+    VOIDEDDATE datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTSETID, FOODINSTRUMENTID)
+);
+
+-- V_FISET_HISTORY (a view in the product; a table here): Mapping/FISetHistoryItemMapping.vb
+CREATE TABLE V_FISET_HISTORY (
+    FOODINSTRUMENTSETID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    PARTICIPATIONDATE varchar(6) NULL,
+    ISSUEDDATE datetime NULL,
+    PRINTEDFDTU datetime NULL,
+    FIRSTUSEDATE datetime NULL,
+    LASTUSEDATE datetime NULL,
+    CycleAdjust varchar(1) NULL,
+    Added varchar(1) NULL,
+    Replacement varchar(1) NULL,
+    PACKAGESIZE int NOT NULL,
+    WICSTATUS varchar(1) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    MAILED varchar(1) NULL,
+    PRIMARY KEY (FOODINSTRUMENTSETID, PACKAGESIZE)
+);
+
+-- V_FI_HISTORY (a view in the product; a table here): Mapping/FIHistoryItemMapping.vb
+CREATE TABLE V_FI_HISTORY (
+    FOODINSTRUMENTID int NOT NULL,
+    FOODINSTRUMENTSETID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    SERIALNO varchar(8) NULL,
+    Reprint varchar(1) NULL,
+    PAIDDATE datetime NULL,
+    PAIDAMT decimal(18,2) NULL,
+    VOIDEDDATE datetime NULL,
+    REPORTEDLOSTDATE datetime NULL,
+    REPORTEDSTOLENDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    STAFFIDVOIDSTOLEN varchar(10) NULL,
+    VoidReason varchar(100) NULL,
+    DirectShip varchar(1) NULL,
+    HasShoppingList varchar(1) NULL,
+    CSignature varchar(500) NULL,
+    EXPIRATIONDATE datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTID, FOODINSTRUMENTSETID)
+);
+
+-- V_FI_TYPE_REFERENCE_BY_QUANTITY (a view in the product; a table here): Mapping/FITypeReferenceReportListItem_ByQuantity_Mapping.vb
+CREATE TABLE V_FI_TYPE_REFERENCE_BY_QUANTITY (
+    SQLText varchar(747) NULL
+);
+
+-- V_FI_TYPE_REFERENCE_BY_TYPE (a view in the product; a table here): Mapping/FITypeReferenceReportListItem_ByType_Mapping.vb
+CREATE TABLE V_FI_TYPE_REFERENCE_BY_TYPE (
+    SQLText varchar(747) NULL
+);
+
+-- V_FOODCATEGORY (a view in the product; a table here): Mapping/FoodCategoryListItemMapping.vb
+CREATE TABLE V_FOODCATEGORY (
+    FOODITEMID int NULL,
+    BASEFOODCATEGORYID varchar(1) NULL,
+    DESCRIPTION varchar(93) NULL,
+    WICSTATUS varchar(1) NULL,
+    ACTIVE varchar(1) NULL
+);
+
+-- V_FOODINSTRUMENTEBT_DISPOSITION (a view in the product; a table here): Mapping/FIDispositionEBTListItemMapping.vb
+CREATE TABLE V_FOODINSTRUMENTEBT_DISPOSITION (
+    CheckNumber varchar(8) NULL,
+    FoodInstrumentType varchar(10) NULL,
+    ServiceSiteId varchar(3) NULL,
+    AgencyId varchar(3) NULL,
+    CheckStatus int NULL,
+    IssuedDate datetime NULL,
+    ParticipationDate varchar(6) NULL,
+    ExpirationDate datetime NULL,
+    FirstUseDate datetime NULL,
+    LastUseDate datetime NULL,
+    PaidDate datetime NULL,
+    PaidAmount decimal(18,2) NULL,
+    VoidDate datetime NULL,
+    VoidReason varchar(1) NULL,
+    ReportedStolenDate datetime NULL,
+    StateWicId varchar(8) NULL,
+    HouseholdId varchar(8) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    WicStatus varchar(1) NULL,
+    EBTCARDPANNBR varchar(20) NULL,
+    EBACCOUNTID int NULL
+);
+
+-- V_FoodInstrumentItemIssuances (a view in the product; a table here): Mapping/FoodInstrumentItemIssuanceMapping.vb
+CREATE TABLE V_FoodInstrumentItemIssuances (
+    FOODINSTRUMENTID int NOT NULL,
+    DISTRIBUTIONITEMID int NOT NULL,
+    ITEMQUANTITY int NULL,
+    FOODITEMID int NULL,
+    DESCRIPTION varchar(60) NULL,
+    LINKAGETYPE varchar(1) NULL,
+    LINKEDDISTRIBUTIONID int NULL,
+    PRIMARY KEY (FOODINSTRUMENTID, DISTRIBUTIONITEMID)
+);
+
+-- V_FOODINSTRUMENTPRINTS (a view in the product; a table here): Mapping/FoodInstrumentPrintListItemMapping.vb
+CREATE TABLE V_FOODINSTRUMENTPRINTS (
+    StatewicId varchar(8) NULL,
+    FirstUseDate datetime NULL,
+    LastUseDate datetime NULL,
+    FICount int NULL
+);
+
+-- V_FOODINSTRUMENTS (a view in the product; a table here): Mapping/FoodInstrumentListItemMapping.vb
+CREATE TABLE V_FOODINSTRUMENTS (
+    FoodInstrumentSetId int NULL,
+    FOODINSTRUMENTID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    HouseholdId varchar(8) NULL,
+    SERIALNO varchar(8) NULL,
+    FIRSTUSEDATE datetime NULL,
+    LASTUSEDATE datetime NULL,
+    ISSUEDDATE datetime NULL,
+    FirstName varchar(30) NULL,
+    MiddleInitial varchar(1) NULL,
+    LastName varchar(1) NULL,
+    VoidedDate datetime NULL,
+    ReportedStolenDate datetime NULL,
+    ReportedLostDate datetime NULL,
+    PaidDate datetime NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    PRIMARY KEY (FOODINSTRUMENTID)
+);
+
+-- V_FOODINSTRUMENTS_IN_BATCH (a view in the product; a table here): Mapping/FoodInstrumentBatchListItemMapping.vb
+CREATE TABLE V_FOODINSTRUMENTS_IN_BATCH (
+    BatchIssueID int NULL,
+    FoodInstrumentSetId int NULL,
+    FOODINSTRUMENTID int NULL,
+    STATEWICID varchar(8) NULL,
+    HouseholdId varchar(8) NULL,
+    SERIALNO varchar(8) NULL,
+    LASTUSEDATE datetime NULL,
+    ISSUEDDATE datetime NULL,
+    VoidedDate datetime NULL,
+    ReportedStolenDate datetime NULL,
+    ReportedLostDate datetime NULL,
+    PaidDate datetime NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    VOIDREASON varchar(1) NULL,
+    AddedDttm datetime NULL
+);
+
+-- V_FOODINSTRUMENTTYPE_FOODITEMS (a view in the product; a table here): Mapping/FoodInstrumentTypeFoodItemMapping.vb
+CREATE TABLE V_FOODINSTRUMENTTYPE_FOODITEMS (
+    FOODINSTRUMENTTYPE varchar(5) NULL,
+    DISTRIBUTIONITEMID decimal(18,2) NULL,
+    QUANTITY decimal(18,2) NULL,
+    WICSTATUS varchar(1) NULL
+);
+
+-- V_FOODINSTRUMENT_DISPOSITION (a view in the product; a table here): Mapping/FIDispositionListItemMapping.vb
+CREATE TABLE V_FOODINSTRUMENT_DISPOSITION (
+    CheckNumber varchar(8) NULL,
+    FoodInstrumentType varchar(10) NULL,
+    ServiceSiteId varchar(3) NULL,
+    CheckStatus int NULL,
+    IssuedDate datetime NULL,
+    ParticipationDate varchar(6) NULL,
+    ExpirationDate datetime NULL,
+    FirstUseDate datetime NULL,
+    LastUseDate datetime NULL,
+    PaidDate datetime NULL,
+    PaidAmount decimal(18,2) NULL,
+    VoidDate datetime NULL,
+    VoidReason varchar(1) NULL,
+    ReportedStolenDate datetime NULL,
+    ReportedLostDate datetime NULL,
+    StateWicId varchar(8) NULL,
+    HouseholdId varchar(8) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    WicStatus varchar(1) NULL,
+    Priority varchar(1) NULL,
+    VendorId varchar(6) NULL,
+    StampNumber varchar(7) NULL,
+    PeerGroup decimal(18,2) NULL,
+    VendorName varchar(50) NULL,
+    AvgPrice decimal(18,2) NULL,
+    PercentOver varchar(2) NULL,
+    MaxPrice decimal(18,2) NULL,
+    IsRejected varchar(1) NULL,
+    Mailed varchar(1) NULL,
+    CREATEUSERID varchar(50) NULL,
+    PRINTEDFDTU datetime NULL,
+    STAFFIDVOIDSTOLEN varchar(50) NULL
+);
+
+-- V_FOODINSTRUMENT_FISCAL_REDEMPTIONS (a view in the product; a table here): Mapping/FoodInstrumentFiscalRedemptionMapping.vb
+CREATE TABLE V_FOODINSTRUMENT_FISCAL_REDEMPTIONS (
+    FiscalYear int NULL,
+    FiscalQuarter int NULL,
+    FiscalMonth int NULL,
+    GranteeId varchar(11) NULL,
+    GranteeName varchar(50) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    StateWicId varchar(8) NULL,
+    SerialNumber varchar(8) NULL,
+    PaidDate datetime NULL,
+    PaidAmount decimal(18,2) NULL,
+    WicStatus varchar(1) NULL,
+    WicStatusDescription varchar(20) NULL,
+    Priority varchar(1) NULL,
+    ParticipationDate varchar(6) NULL,
+    FirstDateToUse datetime NULL,
+    LastDateToUse datetime NULL
+);
+
+-- V_FOODINSTRUMENT_REJECTION_INFO (a view in the product; a table here): Mapping/FIRejectionItemMapping.vb
+CREATE TABLE V_FOODINSTRUMENT_REJECTION_INFO (
+    SerialNo varchar(8) NULL,
+    RejectionCode varchar(255) NULL,
+    RejectionDate datetime NULL,
+    RejectionDescription varchar(135) NULL
+);
+
+-- V_FOOD_INSTRUMENT_ITEMS (a view in the product; a table here): Mapping/FIDetailListItemMapping.vb
+CREATE TABLE V_FOOD_INSTRUMENT_ITEMS (
+    SerialNo varchar(8) NULL,
+    FoodInstrumentId decimal(18,2) NULL,
+    ItemQuantity decimal(18,2) NULL,
+    FoodItemId decimal(18,2) NULL,
+    Description varchar(60) NULL
+);
+
+-- V_FORMULAITEM (a view in the product; a table here): Mapping/FormulaItemMapping.vb
+CREATE TABLE V_FORMULAITEM (
+    FOODITEMID int NULL,
+    FOODITEMFORMULAID int NULL,
+    CLASSIFICATIONCODE varchar(255) NULL,
+    DESCRIPTION varchar(255) NULL,
+    ACTIVE varchar(1) NULL,
+    FORMULATYPE varchar(1) NULL,
+    FORMULATIONBASE varchar(1) NULL,
+    SOURCECD varchar(2) NULL,
+    BASEFOODCATEGORYID varchar(1) NULL,
+    EFFECTIVEDATE datetime NULL,
+    EXPIRATIONDATE datetime NULL,
+    SortOrder int NULL
+);
+
+-- V_ITEMS_PAID_WITHOUT_ISSUANCE (a view in the product; a table here): Mapping/PaidWithoutIssuanceListItemMapping.vb
+CREATE TABLE V_ITEMS_PAID_WITHOUT_ISSUANCE (
+    SerialNo varchar(8) NULL,
+    PaidDate datetime NULL,
+    PaidAmount int NULL
+);
+
+-- V_MEMBERINFOS (a view in the product; a table here): Mapping/MemberIssuanceMapping.vb
+CREATE TABLE V_MEMBERINFOS (
+    DELAYEDBLOODWORK varchar(1) NULL,
+    stateWICID varchar(8) NULL,
+    HouseholdId varchar(8) NULL,
+    FirstName varchar(20) NULL,
+    AGENCYID varchar(3) NULL,
+    ClinicId varchar(3) NULL,
+    ISSUANCEFREQUENCY varchar(1) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    WicStatus varchar(1) NULL,
+    CertificationDueDate datetime NULL,
+    ValidCertification varchar(1) NULL,
+    Terminated varchar(1) NULL,
+    HighRisk varchar(1) NULL,
+    WaitListBeginDate datetime NULL,
+    WaitListEndDate datetime NULL,
+    LastCheckLDTU datetime NULL,
+    DateOfBirth datetime NULL,
+    CategoricalIneligibilityDate datetime NULL,
+    CertificationId int NULL,
+    CertStartDate datetime NULL,
+    CertEndDate datetime NULL,
+    CertEffectiveDate datetime NULL,
+    Reasonremoved varchar(1) NULL,
+    AmountBreastFeeding varchar(1) NULL,
+    PregnancyId int NULL,
+    TermReason varchar(50) NULL,
+    CurrentlyBreastfed varchar(1) NULL,
+    BFVERIFIEDDATE datetime NULL,
+    IdentificationProof varchar(2) NULL,
+    ResidencyProof varchar(2) NULL,
+    ACTDELIVDATE datetime NULL,
+    HOMELESSVERIFIEDDATE datetime NULL,
+    PendingProofBenefitIssued varchar(1) NULL,
+    PendingProof varchar(1) NULL,
+    Homeless varchar(1) NULL,
+    FoodPackageIIIVerifiedDate datetime NULL,
+    VOCDOCUMENT varchar(1) NULL
+);
+
+-- V_OUTSTANDINGSETS (a view in the product; a table here): Mapping/FoodInstrumentSetListItemMapping.vb, Mapping/FoodInstrumetSetListItemMapping.vb
+CREATE TABLE V_OUTSTANDINGSETS (
+    FirstUseDate datetime NULL,
+    VoidedDate datetime NULL,
+    ReportedStolenDate datetime NULL,
+    ReportedLostDate datetime NULL,
+    LastUseDate datetime NULL,
+    IssuedDate varchar(16) NULL,
+    StateWICID varchar(8) NULL,
+    FoodInstrumentSetID int NULL,
+    MemberName varchar(60) NULL,
+    SerialNo varchar(10) NULL,
+    ParticipationDate varchar(8) NULL,
+    DeliverySystemType varchar(1) NULL,
+    PRINTEDFDTU datetime NULL,
+    PAIDDATE datetime NULL
+);
+
+-- V_SpeicalFormulaRxExpirationListItems (a view in the product; a table here): Mapping/SpecialFormulaRxExpirationListItemMapping.vb
+CREATE TABLE V_SpeicalFormulaRxExpirationListItems (
+    STATEWICID varchar(8) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    PrescriptionEndDate datetime NULL,
+    ParticipantName varchar(48) NULL,
+    Description varchar(60) NULL
+);
+
+-- V_STOLEN_LOST_VOIDED_CASHED_EXCEPTIONS (a view in the product; a table here): Mapping/BaseMappings.vb
+CREATE TABLE V_STOLEN_LOST_VOIDED_CASHED_EXCEPTIONS (
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    SerialNo varchar(8) NULL,
+    VoidCode varchar(1) NULL,
+    StateWicId varchar(8) NULL,
+    FoodInstrumentType varchar(5) NULL,
+    PaidAmt int NULL,
+    PaidDate datetime NULL,
+    VoidDate datetime NULL,
+    ReportedStolenDate datetime NULL,
+    StaffID varchar(10) NULL,
+    ProgramCode varchar(1) NULL,
+    VoidedReason varchar(141) NULL
+);
+
+-- V_VOIDED_FOODINSTRUMENTS (a view in the product; a table here): Mapping/VoidedFIListItemMapping.vb
+CREATE TABLE V_VOIDED_FOODINSTRUMENTS (
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    VoidedReasonCode varchar(141) NULL,
+    VoidedDate datetime NULL
+);
+
+-- ======== 051_WIC
+
+-- CUSTOMER: WIC/Inventory/Mapping/CustomerMapping.vb
+CREATE TABLE CUSTOMER (
+    CUSTOMERID int NOT NULL,
+    TYPE varchar(2) NULL,
+    STATEWICID varchar(8) NULL,
+    BFCOUNSELORID int NULL,
+    NONWICWOMANID int NULL,
+    MODIFYUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CUSTOMERID)
+);
+
+-- EXTERNALVENDOR: WIC/Inventory/Mapping/ExternalVendorMapping.vb
+CREATE TABLE EXTERNALVENDOR (
+    EXTERNALVENDORID int NOT NULL,
+    NAME varchar(120) NULL,
+    TYPE varchar(2) NULL,
+    MAILINGADDRESS1 varchar(50) NULL,
+    MAILINGADDRESS2 varchar(50) NULL,
+    MAILINGCITY varchar(30) NULL,
+    MAILINGSTATECD varchar(2) NULL,
+    MAILINGZIPCODE varchar(9) NULL,
+    TELEPHONE varchar(10) NULL,
+    CONTACTNAME varchar(50) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EXTERNALVENDORID)
+);
+
+-- INVENTORYISSUED: WIC/Inventory/Mapping/InventoryIssuedMapping.vb
+CREATE TABLE INVENTORYISSUED (
+    INVENTORYISSUEDID int NOT NULL,
+    INVENTORYID int NULL,
+    INVENTORYITEMID int NULL,
+    CUSTOMERID int NULL,
+    INVENTORYISSUEDESIGNID int NULL,
+    RETURNEDITEMID int NULL,
+    ISSUEDDATE datetime NULL,
+    QUANTITY int NULL,
+    RETURNEDDATE datetime NULL,
+    RETURNEDREASONCD varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (INVENTORYISSUEDID)
+);
+
+-- INVENTORYISSUEDESIGN: WIC/Inventory/Mapping/InventoryIssuedEsignMapping.vb
+CREATE TABLE INVENTORYISSUEDESIGN (
+    INVENTORYISSUEDESIGNID int NOT NULL,
+    SIGNEDDTTM datetime NULL,
+    CSIGNATURE text NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (INVENTORYISSUEDESIGNID)
+);
+
+-- INVENTORYITEM: WIC/Inventory/Mapping/InventoryItemMapping.vb
+CREATE TABLE INVENTORYITEM (
+    INVENTORYITEMID int NOT NULL,
+    INVENTORYID int NULL,
+    SERIALNBR varchar(20) NULL,
+    INVENTORYLOCATIONID int NULL,
+    STATUS varchar(2) NULL,
+    STATUSDATE datetime NULL,
+    CONSIGNEDDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    LOANEDLOCATION varchar(80) NULL,
+    PRIMARY KEY (INVENTORYITEMID)
+);
+
+-- INVENTORYITEMHISTORY: WIC/Inventory/Mapping/InventoryItemHistoryMapping.vb
+CREATE TABLE INVENTORYITEMHISTORY (
+    INVENTORYITEMHISTORYID int NOT NULL,
+    INVENTORYITEMID int NULL,
+    INVENTORYID int NULL,
+    PRODUCTID int NULL,
+    INVENTORYLOCATIONID int NULL,
+    SERIALNBR varchar(20) NULL,
+    STATUS varchar(1) NULL,
+    STATUSDATE datetime NULL,
+    CONSIGNEDDATE datetime NULL,
+    LOANEDLOCATION varchar(80) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (INVENTORYITEMHISTORYID)
+);
+
+-- INVENTORYLOCATION: WIC/Inventory/Mapping/InventoryLocationMapping.vb
+CREATE TABLE INVENTORYLOCATION (
+    INVENTORYLOCATIONID int NOT NULL,
+    LOCATIONID int NULL,
+    NAME varchar(80) NULL,
+    LOCATIONISCLINIC varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (INVENTORYLOCATIONID)
+);
+
+-- INVENTORYLOCATIONMACHINES: WIC/Inventory/Mapping/InventoryLocationMachineMapping.vb
+CREATE TABLE INVENTORYLOCATIONMACHINES (
+    INVENTORYLOCATIONMACHINEID int NOT NULL,
+    INVENTORYLOCATIONID int NULL,
+    NAME varchar(80) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (INVENTORYLOCATIONMACHINEID, NAME)
+);
+
+-- INVENTORYREPLACEMENT: WIC/Inventory/Mapping/InventoryReplacementMapping.vb
+CREATE TABLE INVENTORYREPLACEMENT (
+    INVENTORYREPLACEMENTID int NULL,
+    INVENTORYID int NULL,
+    INVENTORYITEMID int NULL,
+    RECEIVEDDATE datetime NULL,
+    QUANTITY int NULL,
+    NOTES varchar(400) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL
+);
+
+-- INVENTORYRETURNEDITEM: WIC/Inventory/Mapping/InventoryReturnedItemMapping.vb, WIC/Inventory/Mapping/ReturnedItemMapping.vb
+CREATE TABLE INVENTORYRETURNEDITEM (
+    INVENTORYRETURNEDITEMID int NOT NULL,
+    PRODUCTID int NULL,
+    RETURNEDDATE datetime NULL,
+    NOTES varchar(400) NULL,
+    RMANUMBER varchar(25) NULL,
+    SERIALNBR varchar(20) NULL,
+    QUANTITY int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (INVENTORYRETURNEDITEMID)
+);
+
+-- MANUFACTURER: WIC/Inventory/Mapping/ManufacturerMapping.vb
+CREATE TABLE MANUFACTURER (
+    MANUFACTURERID int NOT NULL,
+    NAME varchar(30) NULL,
+    MAILINGADDRESS1 varchar(50) NULL,
+    MAILINGADDRESS2 varchar(50) NULL,
+    MAILINGCITY varchar(30) NULL,
+    MAILINGSTATECD varchar(2) NULL,
+    MAILINGZIPCODE varchar(9) NULL,
+    SHIPPINGADDRESS1 varchar(50) NULL,
+    SHIPPINGADDRESS2 varchar(50) NULL,
+    SHIPPINGCITY varchar(30) NULL,
+    SHIPPINGSTATECD varchar(2) NULL,
+    SHIPPINGZIPCODE varchar(9) NULL,
+    FAXNBR varchar(10) NULL,
+    CONTACTNAME varchar(50) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MANUFACTURERID)
+);
+
+-- MANUFACTURERBRAND: WIC/Inventory/Mapping/ManufacturerBrandMapping.vb
+CREATE TABLE MANUFACTURERBRAND (
+    MANUFACTURERBRANDID int NOT NULL,
+    MANUFACTURERID int NULL,
+    DESCRIPTION varchar(30) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MANUFACTURERBRANDID)
+);
+
+-- MANUFACTURERBRANDTYPE: WIC/Inventory/Mapping/ManufacturerBrandTypeMapping.vb
+CREATE TABLE MANUFACTURERBRANDTYPE (
+    MANUFACTURERBRANDTYPEID int NOT NULL,
+    MANUFACTURERBRANDID int NULL,
+    DESCRIPTION varchar(30) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MANUFACTURERBRANDTYPEID)
+);
+
+-- ORDERITEM: WIC/Inventory/Mapping/OrderItemMapping.vb
+CREATE TABLE ORDERITEM (
+    ORDERREQUESTID int NOT NULL,
+    ORDERITEMID int NOT NULL,
+    PRODUCTID int NULL,
+    PACKAGING varchar(2) NULL,
+    QUANTITY int NULL,
+    ESTIMATEDCOSTEACH decimal(18,2) NULL,
+    ESTIMATEDCOST decimal(18,2) NULL,
+    STATUS varchar(1) NULL,
+    STATUSDATE datetime NULL,
+    USEFOODFUNDS varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ORDERREQUESTID, ORDERITEMID)
+);
+
+-- ORDERITEMRECEIVED: WIC/Inventory/Mapping/OrderItemReceivedMapping.vb
+CREATE TABLE ORDERITEMRECEIVED (
+    ORDERITEMRECEIVEDID int NOT NULL,
+    ORDERREQUESTID int NULL,
+    ORDERITEMID int NULL,
+    QUANTITY int NULL,
+    RECEIVEDDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ORDERITEMRECEIVEDID)
+);
+
+-- ORDERPACKAGING: WIC/Inventory/Mapping/OrderPackagingItemMapping.vb
+CREATE TABLE ORDERPACKAGING (
+    PRODUCTID int NOT NULL,
+    PACKAGING varchar(2) NOT NULL,
+    PACKAGEQUANTITY int NULL,
+    ESTIMATEDPRICE decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PRODUCTID, PACKAGING)
+);
+
+-- ORDERREQUEST: WIC/Inventory/Mapping/OrderRequestMapping.vb
+CREATE TABLE ORDERREQUEST (
+    ORDERREQUESTID int NOT NULL,
+    EXTERNALVENDORID int NULL,
+    ORDERDATE datetime NULL,
+    DUEDATE datetime NULL,
+    STATUS varchar(2) NULL,
+    REFERENCENBR varchar(20) NULL,
+    CANCELDATE datetime NULL,
+    CANCELREASON varchar(2) NULL,
+    ORDEREDBY varchar(60) NULL,
+    ORDERAMOUNT decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ORDERREQUESTID)
+);
+
+-- PRODUCT: WIC/Inventory/Mapping/ProductMapping.vb
+CREATE TABLE PRODUCT (
+    PRODUCTID int NOT NULL,
+    MANUFACTURERID int NULL,
+    MANUFACTURERBRANDID int NULL,
+    MANUFACTURERBRANDTYPEID int NULL,
+    CLASS varchar(2) NULL,
+    SUBCLASS varchar(2) NULL,
+    SUBCLASSUSE varchar(1) NULL,
+    SUBCLASSTYPE varchar(1) NULL,
+    UNITOFMEASURE varchar(2) NULL,
+    BASEFOODCATEGORYID varchar(3) NULL,
+    WICEQUIVALENTUOM varchar(3) NULL,
+    WICEQUIVALENTPKGUNITS decimal(18,2) NULL,
+    STATUS varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PRODUCTID)
+);
+
+-- V_BF_INVENTORY_DETAIL_REPORTLISTITEMS (a view in the product; a table here): WIC/Inventory/Mapping/BFInventoryConsignedReportListItemMapping.vb
+CREATE TABLE V_BF_INVENTORY_DETAIL_REPORTLISTITEMS (
+    ManufacturerName varchar(30) NULL,
+    Brand varchar(30) NULL,
+    BrandType varchar(30) NULL,
+    SubClassUseCode varchar(1) NULL,
+    SubClassUseType varchar(1) NULL,
+    SubClassUseDescription varchar(135) NULL,
+    SubClassTypeDescription varchar(135) NULL,
+    ProductId int NULL,
+    ConsignedDate datetime NULL,
+    ConsignedUnits int NULL,
+    UnitsOnHand int NULL,
+    AgencyId varchar(255) NULL,
+    AgencyName varchar(255) NULL,
+    ServiceSiteId varchar(255) NULL,
+    ServiceSiteName varchar(255) NULL
+);
+
+-- V_BP_INVENTORY_DETAIL (a view in the product; a table here): WIC/Inventory/Mapping/BPInventoryReportListItemMapping.vb
+CREATE TABLE V_BP_INVENTORY_DETAIL (
+    ProductID int NULL,
+    AgencyID varchar(3) NULL,
+    Name varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    ManufacturerName varchar(30) NULL,
+    Brand varchar(30) NULL,
+    BrandType varchar(30) NULL,
+    SubClassUseCode varchar(1) NULL,
+    SubClassUseDescription varchar(135) NULL,
+    SubClassUseType varchar(1) NULL,
+    SubClassTypeDescription varchar(135) NULL,
+    TransactionDate datetime NULL,
+    UnitsConsigned int NULL,
+    UnitsIssued int NULL,
+    UnitsLoaned int NULL
+);
+
+-- V_BREASTFEEDING_INVENTORY (a view in the product; a table here): WIC/Inventory/Mapping/BFInventoryListItemMapping.vb
+CREATE TABLE V_BREASTFEEDING_INVENTORY (
+    ProductId int NULL,
+    PRODUCTNAME varchar(92) NULL,
+    SubClass varchar(20) NULL,
+    SUBCLASSUSE varchar(135) NULL,
+    SUBCLASSTYPE varchar(135) NULL,
+    INVENTORYITEMID int NULL,
+    INVENTORYID int NULL,
+    SERIALNBR varchar(20) NULL,
+    ISTRACKED bit NULL,
+    QUANTITY int NULL,
+    STATUS varchar(1) NULL,
+    INVENTORYLOCATIONID int NULL
+);
+
+-- V_BREASTPUMPISSUANCE (a view in the product; a table here): WIC/Inventory/Mapping/InventoryIssuedListItemMapping.vb
+CREATE TABLE V_BREASTPUMPISSUANCE (
+    InventoryIssuedId int NOT NULL,
+    InventoryId int NOT NULL,
+    InventoryItemId int NOT NULL,
+    CUSTOMERID int NULL,
+    ProductId int NOT NULL,
+    IssuedDate datetime NULL,
+    Quantity int NULL,
+    PRODUCTNAME varchar(20) NULL,
+    Status varchar(1) NULL,
+    SerialNbr varchar(20) NULL,
+    ReturnedDate datetime NULL,
+    SubClass varchar(2) NULL,
+    COUNSELORNAME varchar(49) NULL,
+    ISTRACKED varchar(1) NULL,
+    PRIMARY KEY (InventoryIssuedId, InventoryId, InventoryItemId, ProductId)
+);
+
+-- V_BREASTPUMP_PENDING_RECEIPTS (a view in the product; a table here): WIC/Inventory/Mapping/BreastPumpPendingReceiptsListItemMapping.vb
+CREATE TABLE V_BREASTPUMP_PENDING_RECEIPTS (
+    ManufacturerName varchar(30) NULL,
+    Brand varchar(30) NULL,
+    BrandType varchar(30) NULL,
+    SubClassUseCode varchar(1) NULL,
+    SubClassUseType varchar(1) NULL,
+    SubClassUseDescription varchar(135) NULL,
+    SubClassTypeDescription varchar(135) NULL,
+    ORDERNUMBER int NULL,
+    ORDERDATE datetime NULL,
+    ORDERPACKAGINGQTY int NULL,
+    LINEITEMQTYORDERED int NULL,
+    LINEITEMQTYRECEIVED int NULL
+);
+
+-- V_CONSIGNED_BREASTPUMPS (a view in the product; a table here): WIC/Inventory/Mapping/ConsignedBreastpumpItemMapping.vb
+CREATE TABLE V_CONSIGNED_BREASTPUMPS (
+    MANUFACTURERNAME varchar(30) NULL,
+    MANUFACTURERBRAND varchar(30) NULL,
+    MANUFACTURERBRANDTYPE varchar(30) NULL,
+    SUBCLASSUSE varchar(135) NULL,
+    SUBCLASSTYPE varchar(135) NULL,
+    LOCATIONID int NULL,
+    SERIALNUMBER varchar(20) NULL,
+    STATUS varchar(1) NULL,
+    STATUDDATE datetime NULL,
+    LOCATIONNAME varchar(80) NULL,
+    PRODUCTID int NULL,
+    DISPOSITION varchar(135) NULL,
+    INVENTORYITEMID int NULL,
+    INVENTORYID int NULL,
+    INVENTORYLOCATIONID int NULL,
+    ISTRACKED bit NULL,
+    CONSIGNEDDATE datetime NULL,
+    LOANEDLOCATION varchar(80) NULL
+);
+
+-- V_INVENTORYLOCATION_CLINIC (a view in the product; a table here): WIC/Inventory/Mapping/InventoryLocationClinicItemMapping.vb
+CREATE TABLE V_INVENTORYLOCATION_CLINIC (
+    LOCATIONID int NULL,
+    DESCRIPTION varchar(56) NULL
+);
+
+-- V_INVENTORY_DETAIL (a view in the product; a table here): WIC/Inventory/Mapping/InventoryReportListItemMapping.vb
+CREATE TABLE V_INVENTORY_DETAIL (
+    ProductId int NULL,
+    UnitsOrdered int NULL,
+    UnitsReceived int NULL,
+    PendingReceipt int NULL,
+    UnitsConsigned int NULL,
+    UnitsOnHand int NULL,
+    SubClass varchar(2) NULL,
+    ManufacturerName varchar(30) NULL,
+    Brand varchar(30) NULL,
+    BrandType varchar(30) NULL,
+    SubClassUseCode varchar(1) NULL,
+    SubClassUseType varchar(1) NULL,
+    SubClassUseDescription varchar(135) NULL,
+    SubClassTypeDescription varchar(135) NULL
+);
+
+-- V_INVENTORY_RECEIVED (a view in the product; a table here): WIC/Inventory/Mapping/InventoryReceivedItemMapping.vb
+CREATE TABLE V_INVENTORY_RECEIVED (
+    ProductId int NULL,
+    Quantity int NULL,
+    RECEIVEDDATE datetime NULL
+);
+
+-- V_MANUFACTURERBRAND (a view in the product; a table here): WIC/Inventory/Mapping/ManufacturerBrandListItemMapping.vb
+CREATE TABLE V_MANUFACTURERBRAND (
+    MANUFACTURERBRANDID int NOT NULL,
+    DESCRIPTION varchar(30) NULL,
+    NAME varchar(30) NULL,
+    MANUFACTURERID int NULL,
+    PRIMARY KEY (MANUFACTURERBRANDID)
+);
+
+-- V_MANUFACTURERBRANDTYPE (a view in the product; a table here): WIC/Inventory/Mapping/ManufacturerBrandTypeListItemMapping.vb
+CREATE TABLE V_MANUFACTURERBRANDTYPE (
+    MANUFACTURERBRANDTYPEID int NOT NULL,
+    NAME varchar(30) NULL,
+    TypeDescription varchar(30) NULL,
+    BrandName varchar(30) NULL,
+    PRIMARY KEY (MANUFACTURERBRANDTYPEID)
+);
+
+-- V_MULTIUSE_BREASTPUMP_DETAIL_LIST (a view in the product; a table here): WIC/Inventory/Mapping/MultiuseBreastpumpDetailListItemMapping.vb
+CREATE TABLE V_MULTIUSE_BREASTPUMP_DETAIL_LIST (
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    BreastPumpId varchar(20) NULL,
+    ManufacturerName varchar(30) NULL,
+    Brand varchar(30) NULL,
+    BrandType varchar(30) NULL,
+    SubClassUse varchar(135) NULL,
+    SubClassType varchar(135) NULL,
+    Status varchar(1) NULL,
+    InventoryStatus varchar(559) NULL
+);
+
+-- V_ORDERITEM_DETAILS (a view in the product; a table here): WIC/Inventory/Mapping/OrderItemReportListItemMapping.vb
+CREATE TABLE V_ORDERITEM_DETAILS (
+    OrderNumber int NULL,
+    OrderPackagingQty int NULL,
+    LineItemQtyOrdered int NULL,
+    EstimatedCostEach int NULL,
+    ManufacturerName varchar(30) NULL,
+    Brand varchar(30) NULL,
+    BrandType varchar(30) NULL,
+    SubClassUseCode varchar(1) NULL,
+    SubClassUseDescription varchar(135) NULL,
+    SubClassUseType varchar(1) NULL,
+    SubClassTypeDescription varchar(135) NULL
+);
+
+-- V_ORDERREQUEST_DETAIL (a view in the product; a table here): WIC/Inventory/Mapping/OrderRequestListItemMapping.vb
+CREATE TABLE V_ORDERREQUEST_DETAIL (
+    ORDERREQUESTID int NULL,
+    EXTERNALVENDORID int NULL,
+    ORDERDATE datetime NULL,
+    EXTERNALVENDORNAME varchar(120) NULL,
+    STATUS varchar(2) NULL
+);
+
+-- V_PRODUCTS (a view in the product; a table here): WIC/Inventory/Mapping/ProductListItemMapping.vb
+CREATE TABLE V_PRODUCTS (
+    ProductId int NOT NULL,
+    ManufacturerBrandId int NULL,
+    ManufacturerBrandTypeId int NULL,
+    PRODUCTNAME varchar(20) NULL,
+    ProductClass varchar(20) NULL,
+    SubClass varchar(20) NULL,
+    ClassDescription varchar(135) NULL,
+    SUBCLASSDESCRIPTION varchar(135) NULL,
+    SUBCLASSUSE varchar(135) NULL,
+    SUBCLASSTYPE varchar(135) NULL,
+    UOMDescription varchar(100) NULL,
+    ProductStatus varchar(100) NULL,
+    InventoryId int NOT NULL,
+    ISTRACKED varchar(1) NULL,
+    PRIMARY KEY (ProductId, InventoryId)
+);
+
+-- V_PRODUCTS_CLINIC (a view in the product; a table here): WIC/Inventory/Mapping/ProductClinicListItemMapping.vb
+CREATE TABLE V_PRODUCTS_CLINIC (
+    ProductId int NOT NULL,
+    PRODUCTNAME varchar(20) NULL,
+    SubClass varchar(20) NULL,
+    SUBCLASSUSE varchar(135) NULL,
+    SUBCLASSTYPE varchar(135) NULL,
+    ManufacturerBrandTypeId int NULL,
+    IsTracked varchar(1) NULL,
+    InventoryLocationId int NULL,
+    PRIMARY KEY (ProductId)
+);
+
+-- ======== 055_WICParticipant
+
+-- ADJUNCTIVEINCOMEELIGIBILITY: Mapping/AdjunctiveIncomeEligibilityMapping.vb
+CREATE TABLE ADJUNCTIVEINCOMEELIGIBILITY (
+    ADJUNCTIVEID int NOT NULL,
+    ADJUNCTIVETYPE int NULL,
+    NAME varchar(50) NULL,
+    ACTIVE varchar(1) NULL,
+    INDIVIDUALONLY varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ADJUNCTIVEID)
+);
+
+-- AGENCYPROGRAM: Mapping/AgencyProgramMapping.vb
+CREATE TABLE AGENCYPROGRAM (
+    AGENCYPROGRAMID int NOT NULL,
+    NAME varchar(80) NULL,
+    STATEPROGRAMID int NULL,
+    SORTVALUE int NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYPROGRAMID)
+);
+
+-- AGENCYPROGRAMLOCATION: Mapping/AgencyProgramLocationMapping.vb
+CREATE TABLE AGENCYPROGRAMLOCATION (
+    AGENCYPROGRAMID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYPROGRAMID)
+);
+
+-- AGENCYPROGRAMORGANIZATION: Mapping/AgencyProgramOrganizationMapping.vb
+CREATE TABLE AGENCYPROGRAMORGANIZATION (
+    AGENCYPROGRAMID int NOT NULL,
+    ORGANIZATIONID int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYPROGRAMID)
+);
+
+-- ALERT: Mapping/AlertListItemMapping.vb
+CREATE TABLE ALERT (
+    ALERTID int NOT NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    STATEWICID varchar(8) NULL,
+    PROTECTED varchar(1) NULL,
+    MESSAGETEXT varchar(4000) NULL,
+    ACTIVEDATE datetime NULL,
+    HOUSEHOLDDISPLAY varchar(1) NULL,
+    FMALERT varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ALERTID)
+);
+
+-- ANEMIACUTOFF: Mapping/AnemiaCutoffMapping.vb
+CREATE TABLE ANEMIACUTOFF (
+    WICSTATUS varchar(1) NOT NULL,
+    AGECATEGORYID varchar(2) NOT NULL,
+    ALTITUDEID varchar(2) NOT NULL,
+    SMOKINGAMOUNTID int NOT NULL,
+    HEMATOCRITTHRESHOLD decimal(18,2) NULL,
+    HEMOGLOBINTHRESHOLD decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WICSTATUS, AGECATEGORYID, ALTITUDEID, SMOKINGAMOUNTID)
+);
+
+-- ANTHROPCONTACT: Mapping/AnthropContactMapping.vb
+CREATE TABLE ANTHROPCONTACT (
+    STATEWICID varchar(8) NOT NULL,
+    MEASUREMENTDATE datetime NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    LENGTHINCHES int NULL,
+    LENGTHEIGHTHS int NULL,
+    RECUMBENT varchar(1) NULL,
+    WEIGHTPOUNDS int NULL,
+    WEIGHTOUNCES int NULL,
+    INCORRECTREASON varchar(1) NULL,
+    WICSTATUS varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    MEASUREMENTSOURCE varchar(2) NULL,
+    DONOTPLOT varchar(1) NULL,
+    PRIMARY KEY (STATEWICID, MEASUREMENTDATE)
+);
+
+-- BLOODWORK: Mapping/BloodWorkMapping.vb
+CREATE TABLE BLOODWORK (
+    STATEWICID varchar(8) NOT NULL,
+    RESULTDATE datetime NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    HEMATOCRIT decimal(18,2) NULL,
+    HEMOGLOBIN decimal(18,2) NULL,
+    LEAD int NULL,
+    EP int NULL,
+    EXCEPTIONREASON varchar(1) NULL,
+    WICSTATUS varchar(1) NULL,
+    DELAYEDBLOODWORK varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    PRIMARY KEY (STATEWICID, RESULTDATE)
+);
+
+-- CertHistory: Mapping/CertStepMapping.vb
+CREATE TABLE CertHistory (
+    CertHistoryID int NOT NULL,
+    CertificationID int NULL,
+    MidCertificationID int NULL,
+    CertStepID varchar(10) NULL,
+    StepAcknowledged bit NULL,
+    CreateUserId varchar(20) NULL,
+    CreateDTTM datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDTTM datetime NULL,
+    PRIMARY KEY (CertHistoryID)
+);
+
+-- CERTSTAFFESIGN: Mapping/StaffESignatureMapping.vb
+CREATE TABLE CERTSTAFFESIGN (
+    CERTIFICATIONID int NOT NULL,
+    USERID varchar(20) NULL,
+    CSIGNATURE text NULL,
+    CREATEDUSERID varchar(20) NULL,
+    CREATEDDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CERTIFICATIONID)
+);
+
+-- CHILD: Mapping/Mappings.vb
+CREATE TABLE CHILD (
+    STATEWICID varchar(8) NOT NULL,
+    MOTHERSTATEWICID varchar(8) NULL,
+    EVERBREASTFED varchar(1) NULL,
+    CURRENTLYBREASTFED varchar(1) NULL,
+    AMOUNTBREASTFEEDING varchar(1) NULL,
+    BREASTFEEDINGBEGAN datetime NULL,
+    BREASTFEEDINGEND datetime NULL,
+    BFINFORMATIONDATE datetime NULL,
+    AGEINTROFORMULA varchar(1) NULL,
+    MULTIPLEBIRTH varchar(1) NULL,
+    WEIGHTPOUNDS int NULL,
+    WEIGHTOUNCES int NULL,
+    LENGTHINCHES int NULL,
+    LENGTHEIGHTHS int NULL,
+    PREMATUREBIRTH varchar(1) NULL,
+    WEEKSGESTATION int NULL,
+    DAYSGESTATION int NULL,
+    MOTHERDOB datetime NULL,
+    HEALTHFACILITYID varchar(255) NULL,
+    IMMUNIZATIONCONSENT varchar(1) NULL,
+    REGISTRYID varchar(15) NULL,
+    IMMUNIZATIONSTATUS varchar(1) NULL,
+    IMMUNIZATIONSTATUSUPDATEDATE datetime NULL,
+    REFUSEDVACCINATIONREASON varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    IMMUNIZATIONSTATUSSOURCE varchar(1) NULL,
+    BFVERIFIEDDATE datetime NULL,
+    BFVERIFIEDUPDATEDATE datetime NULL,
+    SUPPFEEDBEGANDATE datetime NULL,
+    TVVIDEOVIEWING varchar(1) NULL,
+    HOUSEHOLDSMOKING varchar(1) NULL,
+    SOLIDSINTRODUCEDDATE datetime NULL,
+    BIRTHINFOUNKNOWN varchar(1) NULL,
+    DIABETESMELLITUS varchar(1) NULL,
+    HYPERTENSION varchar(1) NULL,
+    CURRENTLYBREASTFEDBEYONDONEYEAR varchar(1) NULL,
+    PRIMARY KEY (STATEWICID)
+);
+
+-- CHILDBFSTOPREASON: Mapping/Mappings.vb
+CREATE TABLE CHILDBFSTOPREASON (
+    STATEWICID varchar(8) NOT NULL,
+    STOPPEDBFREASON varchar(1) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, STOPPEDBFREASON)
+);
+
+-- CLINICPROGRAM: Mapping/Mappings.vb
+CREATE TABLE CLINICPROGRAM (
+    CLINICPROGRAMID int NOT NULL,
+    NAME varchar(80) NULL,
+    STATEPROGRAMID varchar(255) NULL,
+    AGENCYPROGRAMID varchar(255) NULL,
+    SORTVALUE varchar(255) NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CLINICPROGRAMID)
+);
+
+-- CLINICPROGRAMLOCATION: Mapping/Mappings.vb
+CREATE TABLE CLINICPROGRAMLOCATION (
+    CLINICPROGRAMID varchar(255) NOT NULL,
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CLINICPROGRAMID, AGENCYID, SERVICESITEID)
+);
+
+-- CLINICPROGRAMORGANIZATION: Mapping/Mappings.vb
+CREATE TABLE CLINICPROGRAMORGANIZATION (
+    CLINICPROGRAMID varchar(255) NOT NULL,
+    ORGANIZATIONID varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CLINICPROGRAMID)
+);
+
+-- DIAGECATEGORY: Mapping/DietIntakeAgeCategoryMapping.vb
+CREATE TABLE DIAGECATEGORY (
+    DIAGECATEGORYID int NOT NULL,
+    WICSTATUS varchar(1) NULL,
+    DESCRIPTION varchar(30) NULL,
+    AGEMETHOD varchar(1) NULL,
+    MINAGE int NULL,
+    MAXAGE int NULL,
+    SORTVALUE int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DIAGECATEGORYID)
+);
+
+-- DIETINTAKECONTACT: Mapping/DietIntakeContactMapping.vb
+CREATE TABLE DIETINTAKECONTACT (
+    STATEWICID varchar(8) NOT NULL,
+    CONTACTDATE datetime NOT NULL,
+    DIAGECATEGORYID int NULL,
+    WICSTATUS varchar(1) NULL,
+    CERTSTARTDATE datetime NULL,
+    BFTIMESPERDAY int NULL,
+    FORMULAOZSPERDAY int NULL,
+    PLANNEDFEEDINGMETHOD varchar(2) NULL,
+    EATINGNONFOODITEMS varchar(1) NULL,
+    VITAMINS varchar(1) NULL,
+    IRONSUPPLEMENTS varchar(1) NULL,
+    SPECIALDIET varchar(1) NULL,
+    REFERBFCOUNSELOR varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, CONTACTDATE)
+);
+
+-- DIETINTAKERESPONSE: Mapping/DietIntakeContactResponseMapping.vb
+CREATE TABLE DIETINTAKERESPONSE (
+    STATEWICID varchar(8) NOT NULL,
+    CONTACTDATE datetime NOT NULL,
+    DIRECOMMENDATIONID int NOT NULL,
+    UNITS int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, CONTACTDATE, DIRECOMMENDATIONID)
+);
+
+-- DISCUSSIONTOPIC: Mapping/DiscussionTopicMapping.vb
+CREATE TABLE DISCUSSIONTOPIC (
+    STATEWICID varchar(8) NOT NULL,
+    CONTACTDATE datetime NOT NULL,
+    CONTACTMETHOD varchar(1) NOT NULL,
+    TOPIC varchar(2) NOT NULL,
+    PRIMARY KEY (STATEWICID, CONTACTDATE, CONTACTMETHOD, TOPIC)
+);
+
+-- DOCUMENTIMAGETYPE: Mapping/DocumentImageTypeMapping.vb
+CREATE TABLE DOCUMENTIMAGETYPE (
+    DOCUMENTIMAGETYPECD varchar(2) NOT NULL,
+    DESCRIPTION varchar(100) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DOCUMENTIMAGETYPECD)
+);
+
+-- DUPLICATEENROLLPARTICIPATION: Mapping/InvestigationResultMapping.vb
+CREATE TABLE DUPLICATEENROLLPARTICIPATION (
+    STATEWICID1 varchar(8) NOT NULL,
+    HOUSEHOLDID1 varchar(8) NULL,
+    LASTNAME1 varchar(25) NULL,
+    FIRSTNAME1 varchar(20) NULL,
+    MIDDLEINITIAL1 varchar(1) NULL,
+    GENDER1 varchar(1) NULL,
+    DATEOFBIRTH1 datetime NULL,
+    STATEWICID2 varchar(8) NOT NULL,
+    HOUSEHOLDID2 varchar(8) NULL,
+    LASTNAME2 varchar(25) NULL,
+    FIRSTNAME2 varchar(20) NULL,
+    MIDDLEINITIAL2 varchar(1) NULL,
+    GENDER2 varchar(1) NULL,
+    DATEOFBIRTH2 datetime NULL,
+    DUALENROLLPRINTCYM int NULL,
+    PARTICIPATIONCYM int NULL,
+    PARTAGENCYID varchar(3) NULL,
+    PARTSERVICESITEID varchar(3) NULL,
+    PARTCYMLASTREPORTED int NULL,
+    PARTINVESTIGATIONCD varchar(2) NULL,
+    PARTINVESTIGATIONDT datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID1, STATEWICID2)
+);
+
+-- DuplicateParticipants: Mapping/DuplicateParticipantMapping.vb
+CREATE TABLE DuplicateParticipants (
+    DuplicateParticipantID varchar(16) NOT NULL,
+    StateWICID1 varchar(8) NULL,
+    StateWICID2 varchar(8) NULL,
+    PercentMatch int NULL,
+    IsDuplicate varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DuplicateParticipantID)
+);
+
+-- EBACCOUNT: Mapping/EBAccountMapping.vb
+CREATE TABLE EBACCOUNT (
+    EBACCOUNTID int NOT NULL,
+    COMPLIANCEBUYID int NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    EFFECTIVEDTTM datetime NULL,
+    TERMINATEDDTTM datetime NULL,
+    REINSTATEDDTTM datetime NULL,
+    AUTHREPPROXYLASTNAME1 varchar(25) NULL,
+    AUTHREPPROXYFIRSTNAME1 varchar(20) NULL,
+    AUTHREPPROXYMIDDLEINITIAL1 varchar(1) NULL,
+    AUTHREPPROXYLASTNAME2 varchar(25) NULL,
+    AUTHREPPROXYFIRSTNAME2 varchar(20) NULL,
+    AUTHREPPROXYMIDDLEINITIAL2 varchar(1) NULL,
+    BENEFITPERIODSTARTDAY int NULL,
+    BENEFITPERIODSTOISSUE int NULL,
+    COMPLIANCEBUY varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EBACCOUNTID)
+);
+
+-- EBTCARDACCT: Mapping/EBTCardAccountMapping.vb
+CREATE TABLE EBTCARDACCT (
+    EBTCARDPANNBR varchar(20) NOT NULL,
+    EBACCOUNTID decimal(18,2) NOT NULL,
+    STATUS varchar(1) NULL,
+    STATUSDTTM datetime NULL,
+    STATUSREASON varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EBTCARDPANNBR, EBACCOUNTID)
+);
+
+-- EBTCARDACCTHISTORY: Mapping/EBTCardAcctHistoryMapping.vb
+CREATE TABLE EBTCARDACCTHISTORY (
+    EBTCARDACCTHISTORYID decimal(18,2) NOT NULL,
+    EBTCARDPANNBR varchar(20) NOT NULL,
+    EBACCOUNTID decimal(18,2) NOT NULL,
+    STATUS varchar(1) NULL,
+    STATUSDTTM datetime NULL,
+    STATUSREASON varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EBTCARDACCTHISTORYID, EBTCARDPANNBR, EBACCOUNTID)
+);
+
+-- EBTHOTCARD: Mapping/EBTHotCardMapping.vb
+CREATE TABLE EBTHOTCARD (
+    EBTCARDPANNBR varchar(20) NOT NULL,
+    EBACCOUNTID decimal(18,2) NOT NULL,
+    TRANSTYPE varchar(3) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    TRANSDTTM datetime NULL,
+    UNLOCKDTTM datetime NULL,
+    REASONCODE varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EBTCARDPANNBR, EBACCOUNTID)
+);
+
+-- EDUCATIONCONTACTITEM: Mapping/EducationContactItemMapping.vb
+CREATE TABLE EDUCATIONCONTACTITEM (
+    STATEWICID varchar(8) NOT NULL,
+    CONTACTDATE datetime NOT NULL,
+    CONTACTMETHOD varchar(1) NOT NULL,
+    CONTACTTYPE varchar(1) NOT NULL,
+    TOPICCD int NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, CONTACTDATE, CONTACTMETHOD, CONTACTTYPE, TOPICCD)
+);
+
+-- EDUCATIONTOPIC: Mapping/EducationTopicMapping.vb
+CREATE TABLE EDUCATIONTOPIC (
+    TOPICCD int NOT NULL,
+    CONTACTMETHOD varchar(1) NOT NULL,
+    CONTACTTYPE varchar(1) NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    INITIALLYSELECTED varchar(1) NULL,
+    WICSTATUS varchar(1) NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (TOPICCD, CONTACTMETHOD, CONTACTTYPE)
+);
+
+-- FIXEDLOCATION: Mapping/FixedLocationListItemMapping.2.vb
+CREATE TABLE FIXEDLOCATION (
+    FIXEDLOCATIONID int NOT NULL,
+    FIXEDLOCATIONDESC varchar(200) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FIXEDLOCATIONID)
+);
+
+-- GOALCONTACT: Mapping/GoalContactMapping.2.vb
+CREATE TABLE GOALCONTACT (
+    STATEWICID varchar(8) NOT NULL,
+    CONTACTDATE datetime NOT NULL,
+    GOAL varchar(1) NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    WICSTATUS varchar(1) NULL,
+    GOALRESULT varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    PRIMARY KEY (STATEWICID, CONTACTDATE, GOAL)
+);
+
+-- GSCHANGEHOUSEHOLDID: Mapping/GsChangeHouseholdIdMapping.2.vb
+CREATE TABLE GSCHANGEHOUSEHOLDID (
+    STATEWICID int NOT NULL,
+    HOUSEHOLDCHANGEEBTID int NOT NULL,
+    DETERMINENEWHOUSEHOLD varchar(1) NULL,
+    REMOVECURRENTBENEFITS varchar(1) NULL,
+    REMOVEAUTHREPCARDS varchar(1) NULL,
+    REVIEWNEWHOUSEHOLD varchar(1) NULL,
+    ADDBENEFITSNEWHOUSEHOLD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    REISSUEFULLBENEFITS varchar(1) NULL,
+    FOODPACKAGEPRORATION varchar(1) NULL,
+    PRIMARY KEY (STATEWICID, HOUSEHOLDCHANGEEBTID)
+);
+
+-- GSCONTROL: Mapping/GsControlMapping.2.vb
+CREATE TABLE GSCONTROL (
+    CERTIFICATIONID int NOT NULL,
+    DEMOGRAPHICSENTERED varchar(1) NULL,
+    EBTHHDEMOGRAPHICSENTERED varchar(1) NULL,
+    HEALTHINFOENTERED varchar(1) NULL,
+    HWBENTERED varchar(1) NULL,
+    IMMUNIZATIONENTERED varchar(1) NULL,
+    DIETINTAKEENTERED varchar(1) NULL,
+    RISKFACTORENTERED varchar(1) NULL,
+    REFERRALOTHPROGENTERED varchar(1) NULL,
+    NUTRITIONEDENTERED varchar(1) NULL,
+    FOODPRESCRIPTIONENTERED varchar(1) NULL,
+    SOAPNOTEENTERED varchar(1) NULL,
+    CPAFOLLOWUPENTERED varchar(1) NULL,
+    ISSUECHECKSENTERED varchar(1) NULL,
+    SYSASSGNPRIORITY varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CERTIFICATIONID)
+);
+
+-- HEALTHNOTE: Mapping/HealthnoteMapping.2.vb
+CREATE TABLE HEALTHNOTE (
+    NOTEID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    NOTETEXT varchar(255) NULL,
+    CERTSTARTDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    NOTETYPE varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    PROTECTED varchar(1) NULL,
+    APPLICATIONAREACD varchar(3) NULL,
+    NOTESUBJECTID varchar(10) NULL,
+    PRIMARY KEY (NOTEID)
+);
+
+-- HOUSEHOLD: Mapping/HouseHoldMapping.vb
+CREATE TABLE HOUSEHOLD (
+    HOUSEHOLDID varchar(8) NOT NULL,
+    ADDRESS varchar(50) NULL,
+    STATECD varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    COUNTYCD varchar(3) NULL,
+    LEGALMUNICIPALITYID varchar(4) NULL,
+    LOCALMUNICIPALITYID varchar(4) NULL,
+    MAILADDRESS varchar(50) NULL,
+    MAILCITY varchar(30) NULL,
+    MAILSTATE varchar(2) NULL,
+    MAILZIP varchar(9) NULL,
+    TELEPHONE1 varchar(10) NULL,
+    COMMENT1 varchar(30) NULL,
+    TELEPHONE2 varchar(10) NULL,
+    COMMENT2 varchar(30) NULL,
+    TANF varchar(1) NULL,
+    FOODSTAMPS varchar(1) NULL,
+    HOUSEHOLDSIZE int NULL,
+    LANGUAGE1 varchar(1) NULL,
+    LANGUAGE1READ varchar(1) NULL,
+    LANGUAGE1SPOKEN varchar(1) NULL,
+    LANGUAGE2 varchar(1) NULL,
+    LANGUAGE2READ varchar(1) NULL,
+    LANGUAGE2SPOKEN varchar(1) NULL,
+    INTERPRETERNEEDED varchar(1) NULL,
+    HOWHEARDABOUTWIC varchar(1) NULL,
+    HOMELESS varchar(1) NULL,
+    MIGRANT varchar(1) NULL,
+    HOUSEHOLDSMOKING varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    FDPIR varchar(1) NULL,
+    LANGUAGEPREFERENCE varchar(2) NULL,
+    HOMELESSVERIFIEDDATE datetime NULL,
+    EMAILADDRESS varchar(100) NULL,
+    EBTPRIMARYCARDHOLDERID varchar(15) NULL,
+    EBTALTERNATECARDHOLDERID varchar(15) NULL,
+    AUTHREPLASTNAME varchar(25) NULL,
+    AUTHREPFIRSTNAME varchar(20) NULL,
+    AUTHREPMIDDLEINITIAL varchar(1) NULL,
+    AUTHREPRELATIONSHIP varchar(10) NULL,
+    AUTHREPMARITALSTATUS varchar(1) NULL,
+    AUTHREPEDUCATIONLEVEL varchar(2) NULL,
+    AUTHREPREGISTERTOVOTE varchar(1) NULL,
+    ALTREP1LASTNAME varchar(25) NULL,
+    ALTREP1FIRSTNAME varchar(20) NULL,
+    ALTREP1MIDDLEINITIAL varchar(1) NULL,
+    ALTREP1RELATIONSHIP varchar(10) NULL,
+    ALTREP2LASTNAME varchar(25) NULL,
+    ALTREP2FIRSTNAME varchar(20) NULL,
+    ALTREP2MIDDLEINITIAL varchar(1) NULL,
+    ALTREP2RELATIONSHIP varchar(10) NULL,
+    PRIMARY KEY (HOUSEHOLDID)
+);
+
+-- HOUSEHOLDCHANGE: Mapping/HouseholdIdChangeMapping.vb
+CREATE TABLE HOUSEHOLDCHANGE (
+    HOUSEHOLDCHANGEID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    AGENCYID varchar(3) NULL,
+    OLDHOUSEHOLDID varchar(8) NULL,
+    NEWHOUSEHOLDID varchar(8) NULL,
+    CHANGEREASON varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (HOUSEHOLDCHANGEID)
+);
+
+-- HOUSEHOLDHISTORY: Mapping/HouseholdHistoryMapping.vb
+CREATE TABLE HOUSEHOLDHISTORY (
+    HOUSEHOLDID varchar(8) NOT NULL,
+    ADDRESS varchar(50) NULL,
+    STATECD varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    COUNTYCD varchar(3) NULL,
+    LEGALMUNICIPALITYID varchar(4) NULL,
+    LOCALMUNICIPALITYID varchar(4) NULL,
+    MAILADDRESS varchar(50) NULL,
+    MAILCITY varchar(30) NULL,
+    MAILSTATE varchar(2) NULL,
+    MAILZIP varchar(9) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    AUTHREPLASTNAME varchar(25) NULL,
+    AUTHREPFIRSTNAME varchar(20) NULL,
+    AUTHREPMIDDLEINITIAL varchar(1) NULL,
+    AUTHREPRELATIONSHIP varchar(10) NULL,
+    AUTHREPMARITALSTATUS varchar(1) NULL,
+    AUTHREPEDUCATIONLEVEL varchar(2) NULL,
+    AUTHREPREGISTERTOVOTE varchar(1) NULL,
+    ALTREP1LASTNAME varchar(25) NULL,
+    ALTREP1FIRSTNAME varchar(20) NULL,
+    ALTREP1MIDDLEINITIAL varchar(1) NULL,
+    ALTREP1RELATIONSHIP varchar(10) NULL,
+    ALTREP2LASTNAME varchar(25) NULL,
+    ALTREP2FIRSTNAME varchar(20) NULL,
+    ALTREP2MIDDLEINITIAL varchar(1) NULL,
+    ALTREP2RELATIONSHIP varchar(10) NULL,
+    CHANGETYPE varchar(20) NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (HOUSEHOLDID)
+);
+
+-- HouseholdLock: Mapping/HouseholdLockItemMapping.vb
+CREATE TABLE HouseholdLock (
+    HouseholdLockId int NOT NULL,
+    HouseholdId varchar(8) NULL,
+    StateWicId varchar(8) NULL,
+    LockedBy varchar(20) NULL,
+    MachineId varchar(100) NULL,
+    LockedDttm datetime NULL,
+    Unlockedttm datetime NULL,
+    BenefitsIssuedDttm datetime NULL,
+    CreateUserId varchar(20) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserId varchar(20) NULL,
+    ModifyDttm datetime NULL,
+    PRIMARY KEY (HouseholdLockId)
+);
+
+-- IMMUNIZATIONDOSE: Mapping/ImmunizationDoseItemMapping.vb
+CREATE TABLE IMMUNIZATIONDOSE (
+    IMMUNIZATIONDOSEID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    SERIESID varchar(15) NULL,
+    VACCINEID varchar(24) NULL,
+    RECEIVEDDATE datetime NULL,
+    VACCINEDOSE varchar(10) NULL,
+    DOSEPROVIDER varchar(10) NULL,
+    RECEIVEDONSITE varchar(1) NULL,
+    DOSESERIALNUMBER varchar(2) NULL,
+    SERIESDOSE int NULL,
+    SENTTOREGISTRY varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    PRIMARY KEY (IMMUNIZATIONDOSEID)
+);
+
+-- IMMUNIZATIONSERIES: Mapping/ImmunizationSeriesItemMapping.vb
+CREATE TABLE IMMUNIZATIONSERIES (
+    SERIESID varchar(15) NOT NULL,
+    FAMILYID varchar(5) NULL,
+    NAME varchar(50) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SERIESID)
+);
+
+-- INCOMECONTACT: Mapping/IncomeContactMapping.vb
+CREATE TABLE INCOMECONTACT (
+    STATEWICID varchar(8) NOT NULL,
+    SCREENDATE datetime NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    ANNUALAMOUNT decimal(18,2) NULL,
+    MONTHLYAMOUNT decimal(18,2) NULL,
+    WEEKLYAMOUNT decimal(18,2) NULL,
+    HOUSEHOLDSIZE int NULL,
+    PRESUMPTIVEELIGIBILITYDATE datetime NULL,
+    PENDINGPROOF varchar(1) NULL,
+    TANF varchar(1) NULL,
+    FOODSTAMPS varchar(1) NULL,
+    MEDICAID varchar(1) NULL,
+    OTHER varchar(1) NULL,
+    FDPIR varchar(1) NULL,
+    TANFPROOFCD varchar(2) NULL,
+    FOODSTAMPSPROOFCD varchar(2) NULL,
+    MEDICAIDPROOFCD varchar(2) NULL,
+    OTHERPROOFCD varchar(2) NULL,
+    FDPIRPROOFCD varchar(2) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    ORIGINALSCREENDATE datetime NULL,
+    PRIMARY KEY (STATEWICID, SCREENDATE)
+);
+
+-- IncomeContactAdjunctiveItem: Mapping/IncomeContactAdjunctiveItemMapping.vb
+CREATE TABLE IncomeContactAdjunctiveItem (
+    STATEWICID varchar(8) NOT NULL,
+    SCREENDATE datetime NOT NULL,
+    ADJUNCTIVEID int NOT NULL,
+    PROOFCODE varchar(3) NULL,
+    INDIVIDUALONLY varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, SCREENDATE, ADJUNCTIVEID)
+);
+
+-- INCOMEELIGIBILITYAMOUNT: Mapping/IncomeEligibilityAmountMapping.vb
+CREATE TABLE INCOMEELIGIBILITYAMOUNT (
+    FISCALYEAR varchar(4) NOT NULL,
+    HOUSEHOLDSIZE int NOT NULL,
+    ANNUALAMOUNT decimal(18,2) NULL,
+    MONTHLYAMOUNT decimal(18,2) NULL,
+    WEEKLYAMOUNT decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FISCALYEAR, HOUSEHOLDSIZE)
+);
+
+-- INCOMEITEM: Mapping/IncomeItemMapping.vb
+CREATE TABLE INCOMEITEM (
+    STATEWICID varchar(8) NOT NULL,
+    SCREENDATE datetime NOT NULL,
+    LINEITEMID int NOT NULL,
+    FREQUENCY varchar(1) NULL,
+    AMOUNT decimal(18,2) NULL,
+    UPDATERECORD varchar(1) NULL,
+    HOURSPERWEEK int NULL,
+    DURATION int NULL,
+    PROOFOFINCOME varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, SCREENDATE, LINEITEMID)
+);
+
+-- INITIALCONTACT: Mapping/InitialContactMapping.vb
+CREATE TABLE INITIALCONTACT (
+    InitialContactID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    INITIALCONTACTDATE datetime NULL,
+    INITIALCONTACTTYPEID int NULL,
+    FIRSTAPPOINTMENTOFFEREDDATE datetime NULL,
+    CERTIFICATIONID int NULL,
+    COMMENTS varchar(50) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    WICStatus varchar(1) NULL,
+    INITIALMIGRANT varchar(1) NULL,
+    PRIMARY KEY (InitialContactID)
+);
+
+-- InterviewAgency: Mapping/InterviewAgencyMapping.vb
+CREATE TABLE InterviewAgency (
+    InterviewAgencyID int NOT NULL,
+    InterviewID int NULL,
+    AgencyID varchar(3) NULL,
+    WICStatus varchar(1) NULL,
+    AgeCategoryID varchar(1) NULL,
+    AmountBreastfeeding varchar(10) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (InterviewAgencyID)
+);
+
+-- InterviewAgencyEditPoint: Interview.vb
+CREATE TABLE InterviewAgencyEditPoint (
+    AgencyID varchar(3) NOT NULL,
+    InterviewType varchar(10) NOT NULL,
+    EditData varchar(255) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (AgencyID, InterviewType)
+);
+
+-- InterviewAgencyRiskFactor: Mapping/InterviewAgencyRiskFactorMapping.vb
+CREATE TABLE InterviewAgencyRiskFactor (
+    InterviewAgencyID int NOT NULL,
+    InterviewID int NOT NULL,
+    InterviewQuestionID int NOT NULL,
+    InterviewAnswerID int NOT NULL,
+    RiskFactorID varchar(6) NOT NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (InterviewAgencyID, InterviewID, InterviewQuestionID, InterviewAnswerID, RiskFactorID)
+);
+
+-- INTRAUTERINEWEIGHT: Mapping/IntrauterineWeightMapping.vb
+CREATE TABLE INTRAUTERINEWEIGHT (
+    WEEKSOFGESTATION int NOT NULL,
+    PERCENTILE10 int NULL,
+    PERCENTILE90 int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WEEKSOFGESTATION)
+);
+
+-- LCLOTHPROGRAM: Mapping/LocalOtherProgramReferenceListItemMapping.vb, Mapping/LocalOtherProgramReferenceMapping.vb
+CREATE TABLE LCLOTHPROGRAM (
+    OTHPROGRAMID int NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    AGENCYID varchar(3) NULL,
+    PRIMARY KEY (OTHPROGRAMID)
+);
+
+-- LOCALUSECAPTION: Mapping/LocalUseCaptionMapping.vb
+CREATE TABLE LOCALUSECAPTION (
+    CAPTIONID int NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    WICSTATUS varchar(1) NULL,
+    ORDINALPOSITION int NULL,
+    INUSE varchar(1) NULL,
+    AGENCYID varchar(3) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    REQUIRED varchar(3) NULL,
+    DATERESET datetime NULL,
+    PRIMARY KEY (CAPTIONID)
+);
+
+-- LOCALUSECODE: Mapping/LocalUseCodeMapping.vb
+CREATE TABLE LOCALUSECODE (
+    VALUEID int NOT NULL,
+    CAPTIONID int NULL,
+    DESCRIPTION varchar(50) NULL,
+    INUSE varchar(1) NULL,
+    AGENCYID varchar(3) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    SortValue int NULL,
+    PRIMARY KEY (VALUEID)
+);
+
+-- MATERIAL: Mapping/MaterialMapping.vb
+CREATE TABLE MATERIAL (
+    MATERIALID int NOT NULL,
+    WicStatus varchar(1) NULL,
+    NAME varchar(50) NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MATERIALID)
+);
+
+-- MaterialContact: Mapping/MaterialContactMapping.vb
+CREATE TABLE MaterialContact (
+    STATEWICID varchar(8) NOT NULL,
+    MaterialDate datetime NOT NULL,
+    MATERIALID int NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, MaterialDate, MATERIALID)
+);
+
+-- MEDICALCLINIC: Mapping/MedicalClinicGridMapping.vb, Mapping/MedicalClinicMapping.vb
+CREATE TABLE MEDICALCLINIC (
+    AgencyID varchar(255) NULL,
+    MedicalClinicId int NOT NULL,
+    MedicalClinicName varchar(255) NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MedicalClinicId)
+);
+
+-- MEDICALHOME: Mapping/MedicalHomeMapping.vb
+CREATE TABLE MEDICALHOME (
+    MEDICALHOMEID int NOT NULL,
+    MEDICALHOMENAME varchar(30) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MEDICALHOMEID)
+);
+
+-- MedicalProvider: Mapping/MedicalProviderGridMapping.vb, Mapping/MedicalProviderMapping.vb
+CREATE TABLE MedicalProvider (
+    AgencyID varchar(255) NULL,
+    MedicalProviderId int NOT NULL,
+    MedicalProviderName varchar(255) NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MedicalProviderId)
+);
+
+-- MEMBERIMAGE: Mapping/MemberImageItemMapping.vb, Mapping/MemberImageMapping.vb
+CREATE TABLE MEMBERIMAGE (
+    STATEWICID varchar(8) NOT NULL,
+    ADDEDDTTM datetime NOT NULL,
+    DOCUMENTIMAGETYPECD varchar(2) NULL,
+    COMMENTS varchar(250) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    IMAGETYPE varchar(1) NULL,
+    CONTENTS varchar(255) NULL,
+    PRIMARY KEY (STATEWICID, ADDEDDTTM)
+);
+
+-- MEMBEROTHINFO: Mapping/MemberOtherInfoMapping.vb
+CREATE TABLE MEMBEROTHINFO (
+    STATEWICID varchar(8) NOT NULL,
+    STATECAPTIONID1 int NULL,
+    STATEVALUEID1 int NULL,
+    STATECAPTIONID2 int NULL,
+    STATEVALUEID2 int NULL,
+    STATECAPTIONID3 int NULL,
+    STATEVALUEID3 int NULL,
+    STATECAPTIONID4 int NULL,
+    STATEVALUEID4 int NULL,
+    STATECAPTIONID5 int NULL,
+    STATEVALUEID5 int NULL,
+    STATECAPTIONID6 int NULL,
+    STATEVALUEID6 int NULL,
+    LOCALCAPTIONID1 int NULL,
+    LOCALVALUEID1 int NULL,
+    LOCALCAPTIONID2 int NULL,
+    LOCALVALUEID2 int NULL,
+    LOCALCAPTIONID3 int NULL,
+    LOCALVALUEID3 int NULL,
+    LOCALCAPTIONID4 int NULL,
+    LOCALVALUEID4 int NULL,
+    LOCALCAPTIONID5 int NULL,
+    LOCALVALUEID5 int NULL,
+    LOCALCAPTIONID6 int NULL,
+    LOCALVALUEID6 int NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID)
+);
+
+-- NutritionAssessmentContact: Mapping/NutritionAssessmentContactMapping.vb
+CREATE TABLE NutritionAssessmentContact (
+    NutritionAssessmentContactID int NOT NULL,
+    StateWICID varchar(8) NULL,
+    ContactDate datetime NULL,
+    CertStartDate datetime NULL,
+    RFAssigned varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (NutritionAssessmentContactID)
+);
+
+-- NutritionAssessmentContactItem: Mapping/NutritionAssessmentContactItemMapping.vb
+CREATE TABLE NutritionAssessmentContactItem (
+    NutritionAssessmentContactItemID int NOT NULL,
+    NutritionAssessmentContactID int NULL,
+    InterviewAgencyID int NULL,
+    InterviewID int NULL,
+    InterviewQuestionID int NULL,
+    InterviewAnswerID int NULL,
+    InterviewShortAnswerID int NULL,
+    InterviewCommentID int NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (NutritionAssessmentContactItemID)
+);
+
+-- NutritionAssessmentContactItemRiskFactor: Mapping/NutritionAssessmentContactItemRiskFactorMapping.vb
+CREATE TABLE NutritionAssessmentContactItemRiskFactor (
+    NutritionAssessmentContactItemRiskFactorID int NOT NULL,
+    NutritionAssessmentContactID int NULL,
+    NutritionAssessmentContactItemID int NULL,
+    InterviewAgencyID int NULL,
+    AmountBreastfeeding2 varchar(10) NULL,
+    RiskFactorID varchar(6) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (NutritionAssessmentContactItemRiskFactorID)
+);
+
+-- ORGANIZATION: Mapping/OrganizationGridMapping.vb, Mapping/OrganizationMapping.vb
+CREATE TABLE ORGANIZATION (
+    ORGANIZATIONID int NOT NULL,
+    NAME varchar(255) NULL,
+    ACTIVE varchar(1) NULL,
+    ADDRESS1 varchar(255) NULL,
+    ADDRESS2 varchar(255) NULL,
+    CITY varchar(255) NULL,
+    STATECD varchar(255) NULL,
+    ZIPCODE varchar(255) NULL,
+    COUNTYCD varchar(255) NULL,
+    TELEPHONE1 varchar(255) NULL,
+    TELEPHONE2 varchar(255) NULL,
+    EMAILADDRESS varchar(255) NULL,
+    CONTACTNAME varchar(255) NULL,
+    ISOUTREACHAGENCY varchar(1) NULL,
+    SORTVALUE int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ORGANIZATIONID)
+);
+
+-- ORGANIZATIONAGENCY: Mapping/OrganizationAgencyMapping.vb
+CREATE TABLE ORGANIZATIONAGENCY (
+    ORGANIZATIONID int NOT NULL,
+    AGENCYID varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ORGANIZATIONID)
+);
+
+-- OTHPROGRAMCONTACT: Mapping/otherprogramcontactmapping.vb
+CREATE TABLE OTHPROGRAMCONTACT (
+    STATEWICID varchar(8) NOT NULL,
+    CONTACTDATE datetime NOT NULL,
+    STATELOCAL varchar(1) NOT NULL,
+    PROGRAMID int NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, CONTACTDATE, STATELOCAL, PROGRAMID)
+);
+
+-- OTHPROGRAMCONTACTLOCAL: Mapping/otherlocalprogramparticipationmapping.vb
+CREATE TABLE OTHPROGRAMCONTACTLOCAL (
+    OTHPROGRAMID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    STATELOCAL varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (OTHPROGRAMID)
+);
+
+-- OTHPROGRAMCONTACTSTATE: Mapping/otherstateprogramparticipationmapping.vb
+CREATE TABLE OTHPROGRAMCONTACTSTATE (
+    REFAGENCYID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    STATELOCAL varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (REFAGENCYID)
+);
+
+-- PEERCOUNSELORREFERRALITEM: Mapping/PeerCounselorReferralItemMapping.vb
+CREATE TABLE PEERCOUNSELORREFERRALITEM (
+    STATEWICID varchar(8) NOT NULL,
+    REFERRALDATE datetime NOT NULL,
+    REFDICTEXTERNALID varchar(10) NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, REFERRALDATE, REFDICTEXTERNALID)
+);
+
+-- POSTPARTUM: Mapping/PostpartumMapping.vb
+CREATE TABLE POSTPARTUM (
+    POSTPARTUMID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    PREGNANCYID int NULL,
+    ACTDELIVDATE datetime NULL,
+    LMPSTART datetime NULL,
+    EXPDELIVDATE datetime NULL,
+    DISCHARGEDATE datetime NULL,
+    WEIGHTGAINED int NULL,
+    WEIGHTATDELIVERY int NULL,
+    CSECTION varchar(1) NULL,
+    ONWICDURINGPREGNANCY varchar(1) NULL,
+    NOPRENATALCARE varchar(1) NULL,
+    PRENATALCAREBEGANDATE varchar(6) NULL,
+    FINALTRIMESTERCIGSDAY int NULL,
+    CURCIGSDAY int NULL,
+    SMOKINGCHANGE varchar(1) NULL,
+    HOUSEHOLDSMOKING varchar(1) NULL,
+    FINALTRIMESTERDRINKSWEEK int NULL,
+    CURDRINKSWEEK int NULL,
+    HEALTHFACILITYID int NULL,
+    LOWBIRTHWEIGHT varchar(1) NULL,
+    PREMATUREBIRTH varchar(1) NULL,
+    NEONATALDEATH varchar(1) NULL,
+    CDCREPORTEDDT datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    MULTIFETALGESTATION varchar(1) NULL,
+    DIABETESMELLITUS varchar(1) NULL,
+    HYPERTENSION varchar(1) NULL,
+    PREPREGBMI decimal(18,2) NULL,
+    CLOSELIVEBIRTH varchar(1) NULL,
+    PRIMARY KEY (POSTPARTUMID)
+);
+
+-- POSTPARTUMINFANTBFSTOPREASON: Mapping/PostpartumInfantBfStopReasonMapping.vb
+CREATE TABLE POSTPARTUMINFANTBFSTOPREASON (
+    POSTPARTUMID int NOT NULL,
+    INFANTNUMBER int NOT NULL,
+    STOPPEDBFREASON varchar(1) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (POSTPARTUMID, INFANTNUMBER, STOPPEDBFREASON)
+);
+
+-- PREGNANCY: Mapping/PregnancyMapping.vb
+CREATE TABLE PREGNANCY (
+    PREGNANCYID int NOT NULL,
+    STATEWICID varchar(8) NULL,
+    PREGRCDDATE datetime NULL,
+    INFODATE datetime NULL,
+    LMPSTART datetime NULL,
+    EXPDELIVDATE datetime NULL,
+    EXPECTMULTIPLEBIRTHS varchar(1) NULL,
+    PLANNEDCSECTION varchar(1) NULL,
+    NOPRENATALCARE varchar(1) NULL,
+    PRENATALCAREBEGANDATE varchar(6) NULL,
+    PREPREGWEIGHT int NULL,
+    PREPREGHEIGHT int NULL,
+    CONCEPTIONAGE int NULL,
+    EDUCATIONLEVEL varchar(1) NULL,
+    MARITALSTATUS varchar(1) NULL,
+    NUMBEROFPREGNANCIES int NULL,
+    Parity int NULL,
+    NUMBERLIVEBIRTHS int NULL,
+    LASTPREGEND varchar(6) NULL,
+    NUMBERWICPREGNANCIES int NULL,
+    MULTIVITAMINUSEDURINGPREG varchar(1) NULL,
+    MULTIVITAMINUSEBEFOREPREG varchar(1) NULL,
+    PREPREGCIGSDAY int NULL,
+    CURCIGSDAY int NULL,
+    SMOKINGCHANGE varchar(1) NULL,
+    HOUSEHOLDSMOKING varchar(1) NULL,
+    PREPREGDRINKSWEEK int NULL,
+    CURDRINKSWEEK int NULL,
+    FEEDINGMETHODCODE varchar(1) NULL,
+    EATINGNONFOODITEMS varchar(1) NULL,
+    CDCREPORTEDDT datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    GESTATIONALDIABETES varchar(1) NULL,
+    DIABETESMELLITUS varchar(1) NULL,
+    HYPERTENSION varchar(1) NULL,
+    PREPREGBMI decimal(18,2) NULL,
+    BFVERIFIEDPREGNANCY datetime NULL,
+    IsCurrentlyBreastfeedingInfant varchar(1) NULL,
+    BFAMTDURINGPREG varchar(1) NULL,
+    IsCurrentlyBreastfeedingChild varchar(1) NULL,
+    CLOSELIVEBIRTH varchar(1) NULL,
+    PRIMARY KEY (PREGNANCYID)
+);
+
+-- PRIORITYPERWICSTATUS: Mapping/PriorityPerWicStatusItemMapping.vb
+CREATE TABLE PRIORITYPERWICSTATUS (
+    WICSTATUS varchar(1) NOT NULL,
+    PRIORITY varchar(1) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WICSTATUS, PRIORITY)
+);
+
+-- REFAGENCYCLINIC: Mapping/ClinicProgramReferenceListItemMapping.vb, Mapping/ClinicProgramReferenceMapping.vb
+CREATE TABLE REFAGENCYCLINIC (
+    REFAGENCYID int NOT NULL,
+    ADDRESS varchar(50) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    CITY varchar(30) NULL,
+    CONTACTNAME varchar(50) NULL,
+    DESCRIPTION varchar(50) NULL,
+    EMAILADDRESS varchar(100) NULL,
+    REFERRALSTATECD varchar(2) NULL,
+    STATECD varchar(2) NULL,
+    TELEPHONE1 varchar(10) NULL,
+    TELEPHONE2 varchar(10) NULL,
+    ZIPCODE varchar(9) NULL,
+    PRIMARY KEY (REFAGENCYID)
+);
+
+-- REFAGENCYLOCAL: Mapping/AgencyProgramReferenceMapping.vb
+CREATE TABLE REFAGENCYLOCAL (
+    REFAGENCYID int NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    AGENCYID varchar(3) NULL,
+    ADDRESS varchar(50) NULL,
+    CITY varchar(30) NULL,
+    CONTACTNAME varchar(50) NULL,
+    EMAILADDRESS varchar(100) NULL,
+    REFERRALSTATECD varchar(2) NULL,
+    STATECD varchar(2) NULL,
+    TELEPHONE1 varchar(10) NULL,
+    TELEPHONE2 varchar(10) NULL,
+    ZIPCODE varchar(9) NULL,
+    PRIMARY KEY (REFAGENCYID)
+);
+
+-- REFAGENCYSTATE: Mapping/StateProgramReferenceListItemMapping.vb, Mapping/StateProgramReferenceMapping.vb
+CREATE TABLE REFAGENCYSTATE (
+    REFAGENCYID int NOT NULL,
+    ADDRESS varchar(50) NULL,
+    CITY varchar(30) NULL,
+    CONTACTNAME varchar(50) NULL,
+    DESCRIPTION varchar(50) NULL,
+    EMAILADDRESS varchar(100) NULL,
+    REFERRALSTATECD varchar(2) NULL,
+    STATECD varchar(2) NULL,
+    TELEPHONE1 varchar(10) NULL,
+    TELEPHONE2 varchar(10) NULL,
+    ZIPCODE varchar(9) NULL,
+    PRIMARY KEY (REFAGENCYID)
+);
+
+-- REFCONTACTAGENCY: Mapping/AgencyReferralContactMapping.vb
+CREATE TABLE REFCONTACTAGENCY (
+    STATEWICID varchar(8) NOT NULL,
+    REFERRALDATE datetime NOT NULL,
+    REFAGENCYID int NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    STATELOCAL varchar(3) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, REFERRALDATE, REFAGENCYID, STATELOCAL)
+);
+
+-- REFCONTACTCLINIC: Mapping/ClinicReferralContactMapping.vb
+CREATE TABLE REFCONTACTCLINIC (
+    STATEWICID varchar(8) NOT NULL,
+    REFERRALDATE datetime NOT NULL,
+    REFAGENCYID int NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    STATELOCAL varchar(3) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, REFERRALDATE, REFAGENCYID, STATELOCAL)
+);
+
+-- REFCONTACTSTATE: Mapping/StateReferralContactMapping.vb
+CREATE TABLE REFCONTACTSTATE (
+    STATEWICID varchar(8) NOT NULL,
+    REFERRALDATE datetime NOT NULL,
+    REFAGENCYID int NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    STATELOCAL varchar(3) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, REFERRALDATE, REFAGENCYID, STATELOCAL)
+);
+
+-- REFERRALCONTACT: Mapping/Mappings.2.vb
+CREATE TABLE REFERRALCONTACT (
+    STATEWICID varchar(8) NOT NULL,
+    REFERRALDATE datetime NOT NULL,
+    CERTSTARTDATE datetime NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, REFERRALDATE)
+);
+
+-- REFERRALCONTACTITEM: Mapping/Mappings.2.vb
+CREATE TABLE REFERRALCONTACTITEM (
+    STATEWICID varchar(8) NOT NULL,
+    REFERRALDATE datetime NOT NULL,
+    STATELOCAL varchar(1) NOT NULL,
+    PROGRAMID int NOT NULL,
+    ORGANIZATIONID int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, REFERRALDATE, STATELOCAL, PROGRAMID)
+);
+
+-- RIGHTSESIGN: Mapping/SignatureMapping.vb
+CREATE TABLE RIGHTSESIGN (
+    RIGHTSESIGNID int NOT NULL,
+    SIGNEDDTTM datetime NULL,
+    CSIGNATURE text NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (RIGHTSESIGNID)
+);
+
+-- RISKFACTOR: Mapping/Mappings.2.vb
+CREATE TABLE RISKFACTOR (
+    CERTIFICATIONID int NOT NULL,
+    RISKFACTORID varchar(6) NOT NULL,
+    ASSIGNMENTMETHOD varchar(1) NULL,
+    HIGHRISK varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    WICSTATUS varchar(1) NULL,
+    AGECATEGORYID varchar(2) NULL,
+    AMOUNTBREASTFEEDING varchar(1) NULL,
+    AmountBreastfeeding2 varchar(1) NULL,
+    PRIMARY KEY (CERTIFICATIONID, RISKFACTORID)
+);
+
+-- RISKFACTORREFERENCE: Mapping/RiskFactorReferenceMapping.vb
+CREATE TABLE RISKFACTORREFERENCE (
+    RISKFACTORID varchar(6) NOT NULL,
+    WICSTATUS varchar(1) NOT NULL,
+    AGECATEGORYID varchar(1) NOT NULL,
+    AMOUNTBREASTFEEDING varchar(1) NOT NULL,
+    PRIORITY varchar(1) NULL,
+    HIGHRISK varchar(1) NULL,
+    THRESHOLDID int NULL,
+    DESCRIPTION varchar(60) NULL,
+    ASSIGNMENTMETHOD varchar(1) NULL,
+    FOODPACKAGEID int NULL,
+    DFPPRIORITY varchar(1) NULL,
+    DEFAULTASSESSMENT varchar(4000) NULL,
+    DEFAULTPLAN varchar(4000) NULL,
+    EFFECTIVEDATE datetime NULL,
+    EXPIRATIONDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    ASSIGNMENTRESTRICTION varchar(1) NULL,
+    AmountBreastfeeding2 varchar(1) NOT NULL,
+    PRIMARY KEY (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2)
+);
+
+-- RISKFACTORTHRESHOLD: Mapping/RiskFactorThresholdMapping.vb
+CREATE TABLE RISKFACTORTHRESHOLD (
+    THRESHOLDID int NOT NULL,
+    ASSIGNMENTTYPE varchar(1) NOT NULL,
+    OPERATIONPRIORITY int NOT NULL,
+    FIELDNAME varchar(20) NULL,
+    OPERATOR varchar(2) NULL,
+    FIELDVALUE varchar(2) NULL,
+    FIELDUNITS varchar(10) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    WHOFIELDVALUE varchar(2) NULL,
+    PRIMARY KEY (THRESHOLDID, ASSIGNMENTTYPE, OPERATIONPRIORITY)
+);
+
+-- SMOKINGAMOUNT: Mapping/SmokingAmountMapping.vb
+CREATE TABLE SMOKINGAMOUNT (
+    SMOKINGAMOUNTID int NOT NULL,
+    DESCRIPTION varchar(30) NULL,
+    MINIMUM int NULL,
+    MAXIMUM int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SMOKINGAMOUNTID)
+);
+
+-- STATEPROGRAM: Mapping/StateProgramMapping.vb
+CREATE TABLE STATEPROGRAM (
+    STATEPROGRAMID int NOT NULL,
+    NAME varchar(80) NULL,
+    SORTVALUE int NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEPROGRAMID)
+);
+
+-- STATEPROGRAMORGANIZATION: Mapping/StateProgramOrganizationMapping.vb
+CREATE TABLE STATEPROGRAMORGANIZATION (
+    STATEPROGRAMID int NOT NULL,
+    ORGANIZATIONID int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEPROGRAMID)
+);
+
+-- STATEUSECAPTION: Mapping/StateUseCaptionMapping.vb
+CREATE TABLE STATEUSECAPTION (
+    CAPTIONID int NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    ORDINALPOSITION int NULL,
+    INUSE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    REQUIRED varchar(3) NULL,
+    DATERESET datetime NULL,
+    PRIMARY KEY (CAPTIONID)
+);
+
+-- STATEUSECODE: Mapping/StateUseCodeMapping.vb
+CREATE TABLE STATEUSECODE (
+    VALUEID int NOT NULL,
+    CAPTIONID int NULL,
+    DESCRIPTION varchar(50) NULL,
+    INUSE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    SortValue int NULL,
+    PRIMARY KEY (VALUEID)
+);
+
+-- TRANSFERHISTORY: Mapping/TransferHistoryMapping.vb
+CREATE TABLE TRANSFERHISTORY (
+    STATEWICID varchar(8) NOT NULL,
+    EFFECTIVEDATE datetime NOT NULL,
+    EFFECTIVETIME varchar(8) NOT NULL,
+    FROMAGENCYID varchar(3) NULL,
+    TOAGENCYID varchar(3) NULL,
+    FROMSERVICESITEID varchar(3) NULL,
+    TOSERVICESITEID varchar(3) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, EFFECTIVEDATE, EFFECTIVETIME)
+);
+
+-- VACCINE: Mapping/VaccineMapping.vb
+CREATE TABLE VACCINE (
+    VACCINEID varchar(24) NOT NULL,
+    SERIESID varchar(10) NULL,
+    DESCRIPTION varchar(50) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VACCINEID)
+);
+
+-- V_AddressLabels (a view in the product; a table here): Mapping/AddressLabelMapping.vb
+CREATE TABLE V_AddressLabels (
+    STATEWICID varchar(8) NULL,
+    HOUSEHOLDID varchar(255) NULL,
+    MailAddress varchar(50) NULL,
+    MailState varchar(2) NULL,
+    MailZip varchar(9) NULL,
+    MailCity varchar(30) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    WicStatus varchar(1) NULL,
+    ServiceSiteId varchar(3) NULL,
+    Telephone varchar(10) NULL
+);
+
+-- V_AGENCYPROGRAM_LOCATION (a view in the product; a table here): Mapping/AgencyProgramLocationListItemMapping.vb
+CREATE TABLE V_AGENCYPROGRAM_LOCATION (
+    AGENCYPROGRAMID int NOT NULL,
+    NAME varchar(80) NULL,
+    AGENCYID varchar(3) NULL,
+    STATEPROGRAMID int NULL,
+    SORTVALUE int NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AGENCYPROGRAMID)
+);
+
+-- V_ALERT (a view in the product; a table here): Mapping/AlertListItemMapping.vb
+CREATE TABLE V_ALERT (
+    ALERTID int NOT NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    STATEWICID varchar(8) NULL,
+    PROTECTED varchar(1) NULL,
+    MESSAGETEXT varchar(4000) NULL,
+    ACTIVEDATE datetime NULL,
+    HOUSEHOLDDISPLAY varchar(1) NULL,
+    FMALERT varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    MEMBERFIRSTNAME varchar(20) NULL,
+    MEMBERLASTNAME varchar(25) NULL,
+    MEMBERMIDDLEINITIAL varchar(1) NULL,
+    PRIMARY KEY (ALERTID)
+);
+
+-- V_CertificationDueSummaryListItems (a view in the product; a table here): Mapping/CertificationDueSummaryListItemMapping.vb
+CREATE TABLE V_CertificationDueSummaryListItems (
+    AgencyId varchar(3) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    CertificationDueDate datetime NULL,
+    CertWicStatus varchar(1) NULL
+);
+
+-- V_CERTIFICATIONNOTICE (a view in the product; a table here): Mapping/CertificationNoticeListItemMapping.vb
+CREATE TABLE V_CERTIFICATIONNOTICE (
+    STATEWICID varchar(8) NULL,
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    ADJUNCTIVEELIGIBILITYPROOF varchar(2000) NULL,
+    ALTAUTHREPNAME varchar(48) NULL,
+    ALTAUTHREPNAME1 varchar(48) NULL,
+    ALTAUTHREPNAME2 varchar(48) NULL,
+    PRESUMPTIVEELIGIBILITYDATE datetime NULL,
+    BLOODWORKDATE datetime NULL,
+    CERTSTARTDATE datetime NULL,
+    CERTEFFECTIVEDATE datetime NULL,
+    CERTENDDATE datetime NULL,
+    DATEOFBIRTH datetime NULL,
+    EDUCATIONCONTACTS int NULL,
+    EP int NULL,
+    EXCEPTIONREASON varchar(135) NULL,
+    GENDER varchar(1) NULL,
+    HEMATOCRIT int NULL,
+    HEMOGLOBIN int NULL,
+    HOUSEHOLDSIZE int NULL,
+    IDPROOF varchar(135) NULL,
+    YEARLYAMOUNT int NULL,
+    SCREENDATE datetime NULL,
+    PROOFOFINCOME varchar(2000) NULL,
+    HOMELESS varchar(1) NULL,
+    MIGRANT varchar(1) NULL,
+    LEAD int NULL,
+    LENGTHEIGHTHS int NULL,
+    LENGTHINCHES int NULL,
+    MEASUREMENTDATE datetime NULL,
+    CERTASSIGNEDPRIORITY varchar(1) NULL,
+    RACEETHNICITYCODE varchar(3) NULL,
+    RECEIVEDSERVICES varchar(2000) NULL,
+    REFERREDSERVICES varchar(2000) NULL,
+    RESIDENCYPROOF varchar(135) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    TELEPHONE varchar(10) NULL,
+    WEIGHTOUNCES int NULL,
+    WEIGHTPOUNDS int NULL,
+    RISKFACTORS varchar(2000) NULL,
+    STATECODE varchar(3) NULL,
+    ZIPCODE varchar(9) NULL,
+    COUNTYCODE varchar(3) NULL,
+    WICCATEGORY varchar(1) NULL
+);
+
+-- V_CERTIFICATION_INELIGIBILITY_NOTICES (a view in the product; a table here): Mapping/CertificationIneligibilityNoticeListItemMapping.vb
+CREATE TABLE V_CERTIFICATION_INELIGIBILITY_NOTICES (
+    Gender varchar(135) NULL,
+    RaceEthnicity varchar(3) NULL,
+    Income int NULL,
+    ProofOfIncome varchar(135) NULL,
+    FamilySize int NULL,
+    IneligibilityReason varchar(135) NULL,
+    FairHearingOfficerName varchar(135) NULL,
+    CertIneligibleDate datetime NULL,
+    AgencyId varchar(3) NULL,
+    Name varchar(50) NULL,
+    AgencyAddress varchar(50) NULL,
+    AgencyZip varchar(9) NULL,
+    AgencyTelephone varchar(30) NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    HouseholdAddress varchar(50) NULL,
+    HouseholdState varchar(2) NULL,
+    HouseholdZip varchar(9) NULL,
+    HouseholdCity varchar(30) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL
+);
+
+-- V_CERT_SUMMARY (a view in the product; a table here): Mapping/CertificationSummaryListItemMapping.vb
+CREATE TABLE V_CERT_SUMMARY (
+    CERTIFICATIONID int NULL,
+    STARTDATE datetime NULL,
+    ENDDATE datetime NULL,
+    CERTEFFECTIVEDATE datetime NULL
+);
+
+-- V_CHECKPICKUPLISTITEMS (a view in the product; a table here): Mapping/Mappings.vb
+CREATE TABLE V_CHECKPICKUPLISTITEMS (
+    ELDESTHOUSEHOLDMEMBERID varchar(8) NULL,
+    STATEWICID varchar(8) NULL,
+    CERTIFICATIONDUEDATE datetime NULL,
+    LastCheckLastDateToUse datetime NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    ServiceSiteAddress varchar(50) NULL,
+    ServiceSiteCity varchar(30) NULL,
+    ServiceSiteState varchar(2) NULL,
+    ServiceSiteZip varchar(9) NULL,
+    ServiceSiteTelephone varchar(20) NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    HouseholdAddress varchar(50) NULL,
+    HouseholdState varchar(2) NULL,
+    HouseholdZip varchar(9) NULL,
+    HouseholdCity varchar(30) NULL,
+    TelephoneNo varchar(30) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    LeadMemberFirstName varchar(20) NULL,
+    LeadMemberLastName varchar(25) NULL,
+    LeadMemberMiddleInitial varchar(1) NULL,
+    LeadMemberCertificationDueDate datetime NULL,
+    LeadMemberLastCheckLastDateToUse datetime NULL,
+    DATEOFBIRTH datetime NULL,
+    WICSTATUS varchar(1) NULL,
+    AMOUNTBREASTFEEDING varchar(1) NULL
+);
+
+-- V_CLIENTSUMMARYBYSERVICETYPE (a view in the product; a table here): Mapping/Mappings.vb
+CREATE TABLE V_CLIENTSUMMARYBYSERVICETYPE (
+    AgencyId varchar(3) NULL,
+    QualifyingDate datetime NULL,
+    ServiceSiteId varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    CertWicStatus varchar(1) NULL,
+    CertAssignedPriority varchar(1) NULL,
+    InitialCertificationCount varchar(255) NULL,
+    SubSequentCertificationCount varchar(255) NULL,
+    FoodPrescriptionChange varchar(255) NULL,
+    CheckPickupCount varchar(255) NULL
+);
+
+-- V_DelayedBloodWorkListItems (a view in the product; a table here): Mapping/BloodWorkListItemMapping.vb
+CREATE TABLE V_DelayedBloodWorkListItems (
+    ServiceSiteName varchar(50) NULL,
+    StateWicId varchar(8) NULL,
+    ParticipantName varchar(49) NULL,
+    AgencyId varchar(3) NULL,
+    ServiceSiteId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ResultDate datetime NULL,
+    PossibleTerminationDate datetime NULL
+);
+
+-- V_DICONTACT_ITEMS (a view in the product; a table here): Mapping/DietIntakeContactItemMapping.vb
+CREATE TABLE V_DICONTACT_ITEMS (
+    CONTACTDATE datetime NULL,
+    AgeCategory varchar(30) NULL,
+    agecategoryid varchar(1) NULL,
+    Wicstatus varchar(1) NULL
+);
+
+-- V_DietIntakeContact (a view in the product; a table here): Mapping/DietIntakeMapping.vb
+CREATE TABLE V_DietIntakeContact (
+    STATEWICID varchar(8) NULL,
+    CONTACTDATE datetime NULL,
+    DIAGECATEGORYID int NULL,
+    WICSTATUS varchar(1) NULL,
+    CERTSTARTDATE datetime NULL,
+    BFTIMESPERDAY int NULL,
+    FORMULAOZSPERDAY int NULL,
+    PLANNEDFEEDINGMETHOD varchar(2) NULL,
+    EATINGNONFOODITEMS varchar(1) NULL,
+    VITAMINS varchar(1) NULL,
+    IRONSUPPLEMENTS varchar(1) NULL,
+    SPECIALDIET varchar(1) NULL,
+    REFERBFCOUNSELOR varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    AgeDescription varchar(30) NULL
+);
+
+-- V_Diet_FoodItems (a view in the product; a table here): Mapping/DietIntakeFoodCategoryMapping.vb
+CREATE TABLE V_Diet_FoodItems (
+    DIRECOMMENDATIONID int NULL,
+    DIFOODCATEGORYID int NOT NULL,
+    DIAGECATEGORYID int NOT NULL,
+    RECOMMENDEDAMOUNT int NULL,
+    FoodDescription varchar(50) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DIFOODCATEGORYID, DIAGECATEGORYID)
+);
+
+-- V_Diet_Recommendations (a view in the product; a table here): Mapping/DietRecommendationMapping.vb
+CREATE TABLE V_Diet_Recommendations (
+    DIRECOMMENDATIONID int NULL,
+    DIAGECATEGORYID int NOT NULL,
+    RECOMMENDEDAMOUNT int NULL,
+    Reported int NULL,
+    FoodDescription varchar(50) NULL,
+    StateWicId varchar(10) NULL,
+    ContactDate datetime NULL,
+    PRIMARY KEY (DIAGECATEGORYID)
+);
+
+-- V_EBTPARTICIPANT_LIST (a view in the product; a table here): ParticipantSearch.vb
+CREATE TABLE V_EBTPARTICIPANT_LIST (
+    EBTCARDPANNBR varchar(20) NULL
+);
+
+-- V_EBTPARTICIPANT_WITH_APPTS (a view in the product; a table here): ParticipantSearch.vb
+CREATE TABLE V_EBTPARTICIPANT_WITH_APPTS (
+    EBTCARDPANNBR varchar(20) NULL
+);
+
+-- V_ENROLLEES (a view in the product; a table here): Mapping/EnrolleesListItemMapping.2.vb
+CREATE TABLE V_ENROLLEES (
+    STATECD varchar(2) NULL,
+    COUNTY varchar(30) NULL,
+    LEGALMUNICIPALITY varchar(30) NULL,
+    COUNT int NULL
+);
+
+-- V_GETRISKFACTORLISTITEMS (a view in the product; a table here): Mapping/Mappings.2.vb
+CREATE TABLE V_GETRISKFACTORLISTITEMS (
+    RISKFACTORID varchar(255) NULL,
+    DESCRIPTION varchar(255) NULL,
+    CERTIFICATIONID int NULL
+);
+
+-- V_HouseholdAddressLabels (a view in the product; a table here): Mapping/HouseholdAddressLabelMapping.vb
+CREATE TABLE V_HouseholdAddressLabels (
+    STATEWICID varchar(8) NULL,
+    HOUSEHOLDID varchar(255) NULL,
+    MailAddress varchar(50) NULL,
+    MailState varchar(2) NULL,
+    MailZip varchar(9) NULL,
+    MailCity varchar(30) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    WicStatus varchar(1) NULL,
+    ServiceSiteId varchar(3) NULL,
+    Telephone varchar(10) NULL
+);
+
+-- V_HOUSEHOLDMEMBERS (a view in the product; a table here): Mapping/HouseHoldMemberItemMapping.vb
+CREATE TABLE V_HOUSEHOLDMEMBERS (
+    HOUSEHOLDID varchar(255) NULL,
+    STATEWICID varchar(255) NOT NULL,
+    NAME varchar(255) NULL,
+    WICSTATUS varchar(255) NULL,
+    WICSTATUSCODE varchar(255) NULL,
+    CLINICID varchar(255) NULL,
+    AGENCYID varchar(255) NULL,
+    CERTSTARTDATE datetime NULL,
+    CERTEFFECTIVEDATE datetime NULL,
+    CERTENDDATE datetime NULL,
+    CERTTERMDATE datetime NULL,
+    CERTINELIGIBLEDATE datetime NULL,
+    DATEOFBIRTH datetime NULL,
+    WEEKSGESTATION int NULL,
+    INSURANCETYPE varchar(255) NULL,
+    MEDICALHOMEID int NULL,
+    LANGUAGE1 varchar(255) NULL,
+    MARITALSTATUS varchar(255) NULL,
+    EDUCATIONLEVEL varchar(255) NULL,
+    AUTHORIZEDREPRESENTATIVE varchar(255) NULL,
+    PROXY1 varchar(255) NULL,
+    PROXY2 varchar(255) NULL,
+    AUTHREPLASTNAME varchar(255) NULL,
+    AUTHREPFIRSTNAME varchar(255) NULL,
+    AUTHREPMIDDLEINITIAL varchar(255) NULL,
+    ALTAUTHREPLASTNAME varchar(255) NULL,
+    ALTAUTHREPFIRSTNAME varchar(255) NULL,
+    ALTAUTHREPMIDDLEINITIAL varchar(255) NULL,
+    PROXYLASTNAME varchar(255) NULL,
+    PROXYFIRSTNAME varchar(255) NULL,
+    PROXYMIDDLEINITIAL varchar(255) NULL,
+    PRIMARY KEY (STATEWICID)
+);
+
+-- V_HOWHEARD (a view in the product; a table here): Mapping/Mappings.2.vb
+CREATE TABLE V_HOWHEARD (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    CLINICID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    APPLICATIONDATE datetime NULL,
+    HOWHEARDABOUTWIC varchar(135) NULL,
+    QUANTITY int NULL
+);
+
+-- V_INELIGIBILITY (a view in the product; a table here): Mapping/IneligibleMemberListItemMapping.vb
+CREATE TABLE V_INELIGIBILITY (
+    SQLText varchar(747) NULL
+);
+
+-- V_INELIGIBILITYNOTICE (a view in the product; a table here): Mapping/IneligibilityNoticeMapping.vb
+CREATE TABLE V_INELIGIBILITYNOTICE (
+    ADDRESS varchar(50) NULL,
+    AGENCYCITY varchar(30) NULL,
+    AGENCYSTATE varchar(30) NULL,
+    AGENCYNAME varchar(50) NULL,
+    AGENCYTELEPHONE varchar(20) NULL,
+    AGENCYZIPCODE varchar(9) NULL,
+    FAIRHEARINGOFFICERNAME varchar(50) NULL,
+    FIRSTNAME varchar(25) NULL,
+    GENDER varchar(1) NULL,
+    HOUSEHOLDSIZE int NULL,
+    YEARLYAMOUNT decimal(18,2) NULL,
+    CERTINELIGIBLEDATE datetime NULL,
+    CERTINELIGIBLERESON varchar(135) NULL,
+    LASTNAME varchar(20) NULL,
+    MAILADDRESS varchar(50) NULL,
+    MAILCITY varchar(30) NULL,
+    MAILSTATE varchar(2) NULL,
+    MAILZIP varchar(10) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    PROOFOFINCOME varchar(3) NULL,
+    RACEETHNICITY varchar(200) NULL,
+    STATEWICID varchar(8) NULL,
+    TELEPHONE varchar(12) NULL,
+    SERVICESITEID varchar(3) NULL
+);
+
+-- V_MEMBERLIST (a view in the product; a table here): Mapping/MemberListItemMapping.vb
+CREATE TABLE V_MEMBERLIST (
+    AgencyId varchar(3) NULL,
+    ServiceSiteId varchar(3) NULL,
+    HouseHoldId varchar(8) NULL,
+    StateWicId varchar(8) NULL,
+    FirstName varchar(8) NULL,
+    MemberName varchar(8) NULL,
+    WICSTATUS varchar(1) NULL,
+    GENDER varchar(1) NULL,
+    DATEOFBIRTH datetime NULL,
+    ISSUANCEFREQUENCY varchar(1) NULL,
+    FOLLOWUPFREQUENCY varchar(1) NULL,
+    FOLLOWUPMETHOD varchar(1) NULL,
+    MailAddress varchar(50) NULL,
+    MailCity varchar(30) NULL,
+    MailState varchar(2) NULL,
+    MailZip varchar(9) NULL,
+    LASTNAME varchar(25) NULL,
+    ONPREMISESDTTM datetime NULL,
+    description varchar(20) NULL
+);
+
+-- V_MEMBER_ADDRESS_INFO (a view in the product; a table here): Mapping/MemberAddressInfoListItemMapping.vb
+CREATE TABLE V_MEMBER_ADDRESS_INFO (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    STATEWICID varchar(8) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    LASTNAME varchar(25) NULL,
+    MEMBERNAME varchar(49) NULL,
+    MAILADDRESS varchar(50) NULL,
+    MAILCITY varchar(30) NULL,
+    MAILSTATE varchar(2) NULL,
+    MAILZIP varchar(9) NULL,
+    TELEPHONE varchar(10) NULL
+);
+
+-- V_MIDCERTIFICATION_ASSESSMENT_REPORT (a view in the product; a table here): Mapping/MidCertAssessmentReportListItemMapping.vb
+CREATE TABLE V_MIDCERTIFICATION_ASSESSMENT_REPORT (
+    GranteeId varchar(11) NULL,
+    GranteeName varchar(50) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    WicStatus varchar(1) NULL,
+    WicStatusDescription varchar(20) NULL,
+    HouseHoldId varchar(8) NULL,
+    StateWicId varchar(8) NULL,
+    ParticipantName varchar(50) NULL,
+    DateOfBirth datetime NULL,
+    AuthRepName varchar(50) NULL,
+    Telephone1 varchar(10) NULL,
+    Telephone2 varchar(10) NULL,
+    LastDateToUse datetime NULL,
+    CertEffectiveDate datetime NULL,
+    CertEndDate datetime NULL,
+    MidCertDueDate datetime NULL,
+    MidCertCompletedDate datetime NULL
+);
+
+-- V_NON_PARTICIPATION_REMINDER_NOTICES (a view in the product; a table here): Mapping/NonParticipationRemainderNoticeListItemMapping.vb
+CREATE TABLE V_NON_PARTICIPATION_REMINDER_NOTICES (
+    CertTermDate datetime NULL,
+    CategoricalineligibilityDate datetime NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    AgencyAddress varchar(50) NULL,
+    AgencyCity varchar(30) NULL,
+    AgencyState varchar(2) NULL,
+    AgencyZip varchar(9) NULL,
+    AgencyTelephone varchar(10) NULL,
+    LanguagePreference varchar(2) NULL,
+    HouseholdId varchar(8) NULL,
+    HouseholdAddress varchar(50) NULL,
+    HouseholdState varchar(2) NULL,
+    HouseholdZip varchar(9) NULL,
+    HouseholdCity varchar(30) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    STATEWICID varchar(8) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    CERTTERMREASON varchar(1) NULL
+);
+
+-- V_PARTICIPANTINSURANCES (a view in the product; a table here): Mapping/participantinsurancelistitemmapping.vb
+CREATE TABLE V_PARTICIPANTINSURANCES (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    COUNTY varchar(30) NULL,
+    INSTYPE varchar(30) NULL,
+    CERTSTARTDATE datetime NULL,
+    CERTENDDATE datetime NULL,
+    TOTP int NULL,
+    TOTI int NULL,
+    TOTB int NULL,
+    TOTC int NULL,
+    TOTN int NULL
+);
+
+-- V_PARTICIPANTSUMMARY (a view in the product; a table here): Mapping/ParticipantSummaryListItemMapping.vb
+CREATE TABLE V_PARTICIPANTSUMMARY (
+    STATEWICID varchar(8) NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    LASTNAME varchar(25) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    DATEOFBIRTH datetime NULL,
+    CERTSTARTDATE datetime NULL,
+    CERTEFFECTIVEDATE datetime NULL,
+    CERTENDDATE datetime NULL,
+    MailADDRESS varchar(50) NULL,
+    MailState varchar(2) NULL,
+    MailZip varchar(9) NULL,
+    MailCity varchar(30) NULL,
+    CountyCd varchar(3) NULL,
+    Telephone1 varchar(10) NULL,
+    AltAuthRepname varchar(48) NULL,
+    Description varchar(20) NULL,
+    CertAssignedPriority varchar(1) NULL
+);
+
+-- V_PARTICIPANTSUMMARY_FOODINSTRUMENTS (a view in the product; a table here): Mapping/PrtFoodInstrumentListItemMapping.vb
+CREATE TABLE V_PARTICIPANTSUMMARY_FOODINSTRUMENTS (
+    STATEWICID varchar(8) NULL,
+    TotalFoodInstruments int NULL,
+    LastUseDate datetime NULL,
+    FirstUseDate datetime NULL
+);
+
+-- V_PARTICIPANTSUMMARY_FOODPACKAGE (a view in the product; a table here): Mapping/PrtFoodPackageListItemMapping.vb
+CREATE TABLE V_PARTICIPANTSUMMARY_FOODPACKAGE (
+    STATEWICID varchar(8) NULL,
+    PrescriptionDate datetime NULL,
+    Description varchar(60) NULL,
+    UNITOFMEASURE varchar(3) NULL,
+    ITEMQUANTITY int NULL
+);
+
+-- V_PARTICIPANTSUMMARY_GROUP_EDUCATION_TOPICS (a view in the product; a table here): Mapping/PrtGeTopicListItemMapping.vb
+CREATE TABLE V_PARTICIPANTSUMMARY_GROUP_EDUCATION_TOPICS (
+    STATEWICID varchar(8) NULL,
+    ContactDate datetime NULL,
+    TopicCD int NULL,
+    Description varchar(60) NULL,
+    CONTACTMETHOD varchar(1) NULL
+);
+
+-- V_PARTICIPANTSUMMARY_HEIGHT_WEIGHT_BLOOD (a view in the product; a table here): Mapping/HeightWeightBloodWorkListItemMapping.vb
+CREATE TABLE V_PARTICIPANTSUMMARY_HEIGHT_WEIGHT_BLOOD (
+    StateWicId varchar(8) NULL,
+    ResultDate datetime NULL,
+    HemoGlobin decimal(18,2) NULL,
+    HEMATOCRIT decimal(18,2) NULL,
+    LEAD int NULL,
+    EP int NULL,
+    ExceptionReason varchar(1) NULL,
+    MeasurementDate datetime NULL,
+    LengthInches int NULL,
+    Lengtheighths int NULL,
+    WeightPounds int NULL,
+    WeightOunces int NULL,
+    ExceptionReasonDesc varchar(135) NULL,
+    Stature varchar(100) NULL,
+    WeightStaturePercentage varchar(20) NULL,
+    HeightForAgePercent varchar(20) NULL,
+    WeightForAgePercent varchar(20) NULL,
+    BMI varchar(20) NULL,
+    BMIPercentage varchar(20) NULL
+);
+
+-- V_PARTICIPANTSUMMARY_RISKFACTORS (a view in the product; a table here): Mapping/PrtRiskFactorListItemMapping.vb
+CREATE TABLE V_PARTICIPANTSUMMARY_RISKFACTORS (
+    STATEWICID varchar(8) NULL,
+    RiskFactorId varchar(6) NULL,
+    WicStatus varchar(1) NULL,
+    CERTSTARTDATE datetime NULL,
+    CERTEFFECTIVEDATE datetime NULL,
+    CERTENDDATE datetime NULL,
+    Description varchar(60) NULL
+);
+
+-- V_PARTICIPANT_INVESTIGATION_RESULTS (a view in the product; a table here): Mapping/InvestigationResultListItemMapping.vb
+CREATE TABLE V_PARTICIPANT_INVESTIGATION_RESULTS (
+    StateWICId1 varchar(8) NULL,
+    HouseholdId1 varchar(8) NULL,
+    LastName1 varchar(25) NULL,
+    FirstName1 varchar(20) NULL,
+    MiddleInitial1 varchar(1) NULL,
+    Gender1 varchar(1) NULL,
+    DateOfBirth1 datetime NULL,
+    StateWICID2 varchar(8) NULL,
+    HouseholdID2 varchar(8) NULL,
+    LastName2 varchar(25) NULL,
+    FirstName2 varchar(20) NULL,
+    MiddleInitial2 varchar(1) NULL,
+    Gender2 varchar(1) NULL,
+    DateOfBirth2 datetime NULL,
+    ParticipationCYM int NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL,
+    PartCYMLastReported int NULL,
+    InvestigationCode varchar(2) NULL,
+    InvestigationDate datetime NULL
+);
+
+-- V_PARTICIPANT_LIST (a view in the product; a table here): Mapping/participantlistitemmapping.vb
+CREATE TABLE V_PARTICIPANT_LIST (
+    STATEWICID varchar(8) NOT NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    LASTNAME varchar(25) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    DATEOFBIRTH datetime NULL,
+    SSN varchar(9) NULL,
+    TERMINATEDDATE datetime NULL,
+    CERTSTARTDATE datetime NULL,
+    CERTIFICATIONDUEDATE datetime NULL,
+    TERMINATED varchar(1) NULL,
+    LASTCHECKLDTU datetime NULL,
+    ISSUANCEFREQUENCY varchar(135) NULL,
+    ONPREMISESDTTM datetime NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    CERTIFICATIONID int NULL,
+    CERTTERMREASON varchar(1) NULL,
+    CERTEFFECTIVEDATE datetime NULL,
+    CERTENDDATE datetime NULL,
+    WICSTATUS varchar(20) NULL,
+    GENDER varchar(135) NULL,
+    RACEETHNICITY varchar(3) NULL,
+    MOTHERFIRSTNAME varchar(20) NULL,
+    MOTHERMIDDLEINITIAL varchar(1) NULL,
+    MOTHERLASTNAME varchar(25) NULL,
+    AUTHREPLASTNAME varchar(25) NOT NULL,
+    AUTHREPFIRSTNAME varchar(25) NOT NULL,
+    AUTHREPMIDDLEINITIAL varchar(20) NOT NULL,
+    ADDRESS varchar(50) NULL,
+    EXTERNALID varchar(30) NOT NULL,
+    MidCertDueDate datetime NULL,
+    MidCertCompleteDate datetime NULL,
+    ONSITECLNID varchar(9) NULL,
+    DuplicateOf varchar(8) NULL,
+    PRIMARY KEY (STATEWICID, AUTHREPLASTNAME, AUTHREPFIRSTNAME, AUTHREPMIDDLEINITIAL, EXTERNALID)
+);
+
+-- V_PARTICIPANT_WITH_APPTS (a view in the product; a table here): Mapping/participantlistitemwithapptsmapping.vb
+CREATE TABLE V_PARTICIPANT_WITH_APPTS (
+    STATEWICID varchar(8) NOT NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    LASTNAME varchar(25) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    DATEOFBIRTH datetime NULL,
+    TERMINATEDDATE datetime NULL,
+    CERTSTARTDATE datetime NULL,
+    CERTIFICATIONDUEDATE datetime NULL,
+    TERMINATED varchar(1) NULL,
+    LASTCHECKLDTU datetime NULL,
+    ISSUANCEFREQUENCY varchar(135) NULL,
+    ONPREMISESDTTM datetime NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    CERTIFICATIONID int NULL,
+    CERTTERMREASON varchar(1) NULL,
+    CERTEFFECTIVEDATE datetime NULL,
+    CERTENDDATE datetime NULL,
+    WICSTATUS varchar(20) NULL,
+    GENDER varchar(135) NULL,
+    APPOINTMENTID int NULL,
+    APPOINTMENTDATE datetime NULL,
+    APPOINTMENTTYPE varchar(50) NULL,
+    RESOURCENAME varchar(50) NULL,
+    SSN varchar(9) NULL,
+    APPOINTMENTTIME varchar(4) NULL,
+    PANNUMBER varchar(20) NULL,
+    AppointmentKept varchar(1) NULL,
+    AUTHREPLASTNAME varchar(25) NOT NULL,
+    AUTHREPFIRSTNAME varchar(20) NOT NULL,
+    AUTHREPMIDDLEINITIAL varchar(1) NOT NULL,
+    DuplicateOf varchar(8) NULL,
+    PRIMARY KEY (STATEWICID, AUTHREPLASTNAME, AUTHREPFIRSTNAME, AUTHREPMIDDLEINITIAL)
+);
+
+-- V_PendingCertifications (a view in the product; a table here): Mapping/PendingCertificationListItemMapping.vb
+CREATE TABLE V_PendingCertifications (
+    STATEWICID varchar(8) NULL,
+    IncomepleteReason varchar(35) NULL,
+    CERTSTARTDATE datetime NULL,
+    AppointmentDate datetime NULL,
+    ServiceSiteName varchar(50) NULL,
+    ServiceSiteId varchar(3) NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    HouseholdAddress varchar(50) NULL,
+    HouseholdState varchar(2) NULL,
+    HouseholdZip varchar(9) NULL,
+    HouseholdCity varchar(30) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    AgencyName varchar(50) NULL,
+    AgencyId varchar(3) NULL,
+    TelephoneNo varchar(13) NULL
+);
+
+-- V_PENDING_TERMINATION_NOTICES (a view in the product; a table here): Mapping/PendingTerminationNoticeListItemMapping.vb
+CREATE TABLE V_PENDING_TERMINATION_NOTICES (
+    STATEWICID varchar(8) NULL,
+    NOTICEPERIODSTARTDATE datetime NULL,
+    PendingTerminationDate datetime NULL,
+    PendingTerminationReason varchar(135) NULL,
+    ServiceSiteId varchar(3) NULL,
+    CertificationId int NULL,
+    PendingCertificationID int NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    AgencyAddress varchar(50) NULL,
+    AgencyZip varchar(9) NULL,
+    AgencyTelephone varchar(30) NULL,
+    AgencyCity varchar(30) NULL,
+    AgencyState varchar(30) NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    HouseholdAddress varchar(50) NULL,
+    HouseholdState varchar(2) NULL,
+    HouseholdZip varchar(9) NULL,
+    HouseholdCity varchar(30) NULL,
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL
+);
+
+-- V_QUEUEDINELIGIBILITYNOTICE (a view in the product; a table here): Mapping/Mappings.2.vb
+CREATE TABLE V_QUEUEDINELIGIBILITYNOTICE (
+    ADDRESS varchar(50) NULL,
+    AGENCYCITY varchar(30) NULL,
+    AGENCYSTATE varchar(30) NULL,
+    AGENCYNAME varchar(50) NULL,
+    AGENCYTELEPHONE varchar(20) NULL,
+    AGENCYZIPCODE varchar(9) NULL,
+    FAIRHEARINGOFFICERNAME varchar(50) NULL,
+    FIRSTNAME varchar(25) NULL,
+    GENDER varchar(1) NULL,
+    HOUSEHOLDSIZE int NULL,
+    YEARLYAMOUNT decimal(18,2) NULL,
+    CERTINELIGIBLEDATE datetime NULL,
+    CERTINELIGIBLERESON varchar(135) NULL,
+    LASTNAME varchar(20) NULL,
+    MAILADDRESS varchar(50) NULL,
+    MAILCITY varchar(30) NULL,
+    MAILSTATE varchar(2) NULL,
+    MAILZIP varchar(10) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    PROOFOFINCOME varchar(3) NULL,
+    RACEETHNICITY varchar(200) NULL,
+    STATEWICID varchar(8) NULL,
+    TELEPHONE varchar(12) NULL,
+    SERVICESITEID varchar(3) NULL,
+    QUEUEDINELIGIBILITYDATE datetime NULL,
+    QUEUEDINELIGIBILITYNOTICE varchar(1) NULL
+);
+
+-- V_REFERRALS (a view in the product; a table here): Mapping/WicReferralListItemMapping.vb
+CREATE TABLE V_REFERRALS (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    REFERREDAGENCY varchar(50) NULL,
+    REFERREDLEVEL varchar(1) NULL,
+    REFERRALDATE datetime NULL,
+    QUANTITY int NULL
+);
+
+-- V_REFERRAL_CONTACT_LISTITEMS (a view in the product; a table here): Mapping/Mappings.2.vb
+CREATE TABLE V_REFERRAL_CONTACT_LISTITEMS (
+    StateWicId varchar(8) NULL,
+    ReferralDate datetime NULL,
+    ProgramId int NOT NULL,
+    CertStartDate datetime NOT NULL,
+    ProgramName varchar(80) NULL,
+    OrganizationId int NULL,
+    OrganizationName varchar(80) NULL,
+    Address1 varchar(50) NULL,
+    Address2 varchar(50) NULL,
+    City varchar(30) NULL,
+    StateCd varchar(2) NULL,
+    StateLocal varchar(2) NULL,
+    ZipCode varchar(9) NULL,
+    Telephone1 varchar(10) NULL,
+    Telephone2 varchar(10) NULL,
+    EmailAddress varchar(100) NULL,
+    CreateDtTm datetime NOT NULL,
+    CreateUserId varchar(20) NULL,
+    ModifyDtTm datetime NOT NULL,
+    ModifyUserId varchar(20) NULL,
+    PRIMARY KEY (ProgramId, CertStartDate, CreateDtTm, ModifyDtTm)
+);
+
+-- V_REFERRAL_ITEMS (a view in the product; a table here): Mapping/Mappings.2.vb
+CREATE TABLE V_REFERRAL_ITEMS (
+    ProgramLevel varchar(1) NULL,
+    StateProgramId int NULL,
+    AgencyProgramId int NULL,
+    ClinicProgramId int NULL,
+    OrganizationId int NULL,
+    ACTIVE varchar(1) NULL,
+    OrganizationName varchar(80) NULL,
+    OrganizationAddress1 varchar(50) NULL,
+    OrganizationAddress2 varchar(50) NULL,
+    ProgramName varchar(80) NULL,
+    AgencyId varchar(3) NULL,
+    CliniServiceSiteId varchar(3) NULL,
+    City varchar(30) NULL,
+    StateCd varchar(2) NULL,
+    ZipCode varchar(9) NULL,
+    Telephone1 varchar(10) NULL,
+    Telephone2 varchar(10) NULL,
+    EmailAddress varchar(100) NULL
+);
+
+-- V_REFRRAL (a view in the product; a table here): Mapping/Mappings.2.vb
+CREATE TABLE V_REFRRAL (
+    StateWicId varchar(8) NULL,
+    ReferralDate datetime NULL,
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    STATELOCAL varchar(1) NULL,
+    ProgramId int NOT NULL,
+    STATEPROGRAM varchar(80) NULL,
+    CLINICPROGRAM varchar(80) NULL,
+    AGENCYPROGRAM varchar(80) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    PRIMARY KEY (ProgramId)
+);
+
+-- V_TERMINATION_NOTICES (a view in the product; a table here): Mapping/TerminationNoticeMapping.vb
+CREATE TABLE V_TERMINATION_NOTICES (
+    FirstName varchar(20) NULL,
+    LastName varchar(25) NULL,
+    MiddleInitial varchar(1) NULL,
+    StateWicID varchar(8) NULL,
+    Gender varchar(1) NULL,
+    RACEETHNICITY varchar(3) NULL,
+    MailAddress varchar(50) NULL,
+    MailCity varchar(30) NULL,
+    MailState varchar(2) NULL,
+    MailZip varchar(9) NULL,
+    TelePhone1 varchar(10) NULL,
+    CertTermReason varchar(1) NULL,
+    CERTIFICATIONID int NULL,
+    CERTTERMDATE datetime NULL,
+    FAIRHEARINGOFFICERNAME varchar(50) NULL,
+    NAME varchar(50) NULL,
+    ADDRESS varchar(50) NULL,
+    CITY varchar(30) NULL,
+    ZIPCODE varchar(9) NULL,
+    FAIRHEARINGOFFICERTELEPHONE varchar(10) NULL,
+    HouseholdId varchar(8) NULL,
+    AgencyState varchar(2) NULL
+);
+
+-- V_UNSIGNED_CERTIFIED_PARTICIPANTS (a view in the product; a table here): Mapping/SignatureListItemMapping.vb
+CREATE TABLE V_UNSIGNED_CERTIFIED_PARTICIPANTS (
+    RIGHTSESIGNID varchar(255) NULL,
+    PARTICIPANTNAME varchar(255) NULL,
+    CERTIFICATIONID varchar(255) NULL
+);
+
+-- V_WAITINGLISTACTIVATIONNOTICELISTITEMS (a view in the product; a table here): Mapping/WaitingListActivationListItemMapping.vb
+CREATE TABLE V_WAITINGLISTACTIVATIONNOTICELISTITEMS (
+    STATEWICID varchar(8) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    HOUSEHOLDADDRESS varchar(50) NULL,
+    LASTNAME varchar(25) NULL,
+    HOUSEHOLDCITY varchar(30) NULL,
+    HOUSEHOLDSTATE varchar(2) NULL,
+    NAME varchar(50) NULL,
+    HOUSEHOLDZIP varchar(9) NULL,
+    AGENCYADDRESS varchar(50) NULL,
+    AGENCYCITY varchar(30) NULL,
+    AGENCYTELEPHONE varchar(20) NULL,
+    AGENCYZIP varchar(9) NULL,
+    WAITLISTENDDATE datetime NULL,
+    ISACTIVATIONNOTICEQUEUED varchar(1) NULL,
+    HOUSEHOLDLANGUAGEPREFERENCE varchar(1) NULL
+);
+
+-- V_WaitingListItems (a view in the product; a table here): Mapping/WaitingListItemMapping.vb
+CREATE TABLE V_WaitingListItems (
+    SERVICESITEID varchar(3) NULL,
+    AGENCYID varchar(3) NULL,
+    STATEWICID varchar(8) NULL,
+    PARTICIPANTNAME varchar(48) NULL,
+    WICSTATUS varchar(1) NULL,
+    APPTSCHEDULEDFLAG varchar(1) NULL,
+    TELEPHONE1 varchar(10) NULL,
+    CALLPLACED varchar(1) NULL,
+    LETTERSENT varchar(1) NULL,
+    PRIORITY varchar(1) NULL,
+    DATEOFBIRTH datetime NULL,
+    HASCOMPLETEDCERTIFICATIONATTEMPT varchar(1) NULL,
+    ISACTIVATIONNOTICEQUEUED varchar(1) NULL,
+    WAITINGLISTDATE datetime NULL,
+    APPLICATIONDATE datetime NULL
+);
+
+-- V_WAITINGLISTSUMMARY (a view in the product; a table here): Mapping/WaitingPriorityListItemMapping.vb
+CREATE TABLE V_WAITINGLISTSUMMARY (
+    AGENCYID varchar(3) NULL,
+    AGENCYNAME varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    CERTASSIGNEDPRIORITY varchar(50) NULL,
+    TOTN int NULL,
+    TOTB int NULL,
+    TOTC int NULL,
+    TOTP int NULL,
+    TOTI int NULL
+);
+
+-- V_XFER_HISTORY (a view in the product; a table here): Mapping/XferHistoryListItemMapping.vb
+CREATE TABLE V_XFER_HISTORY (
+    STATEWICID varchar(8) NULL,
+    FIRSTNAME varchar(20) NULL,
+    LASTNAME varchar(25) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    XFERFROM varchar(102) NULL,
+    XFERTO varchar(102) NULL,
+    STAFFID varchar(20) NULL,
+    EFFECTIVEDATE datetime NULL,
+    EFFECTIVETIME varchar(8) NULL
+);
+
+-- WAITINGLIST: Mapping/WaitingListMapping.vb
+CREATE TABLE WAITINGLIST (
+    STATEWICID varchar(8) NOT NULL,
+    ADDEDDATE datetime NOT NULL,
+    TIMEADDED varchar(1) NULL,
+    CALLPLACED varchar(1) NULL,
+    LETTERSENT varchar(1) NULL,
+    APPLICATIONDATE datetime NULL,
+    PRIORITY varchar(1) NULL,
+    VOCDOCUMENT varchar(1) NULL,
+    REASONREMOVED varchar(1) NULL,
+    WICSTATUSSORTVALUE varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(10) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(10) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STATEWICID, ADDEDDATE)
+);
+
+-- WLELIGIBILITYCRITERIA: Mapping/WaitingListEligibilityCriteriaMapping.vb
+CREATE TABLE WLELIGIBILITYCRITERIA (
+    WLEligibilityCriteriaID int NOT NULL,
+    WLEligibilityProfileID int NULL,
+    WICSTATUS varchar(1) NULL,
+    PRIORITY int NULL,
+    AGECATEGORYID varchar(1) NULL,
+    EFFECTIVEDATE datetime NULL,
+    EXPIRATIONDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WLEligibilityCriteriaID)
+);
+
+-- WLELIGIBILITYPROFILE: Mapping/WaitingListEligibilityProfileMapping.vb
+CREATE TABLE WLELIGIBILITYPROFILE (
+    WLEligibilityProfileID int NOT NULL,
+    EFFECTIVEDATE datetime NULL,
+    EXPIRATIONDATE datetime NULL,
+    LOWESTUNSERVEDPRIORITY int NULL,
+    VOCDOCUMENT varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WLEligibilityProfileID)
+);
+
+-- WOMAN: Mapping/WomanMapping.vb
+CREATE TABLE WOMAN (
+    STATEWICID varchar(8) NOT NULL,
+    LOWBIRTHWEIGHT varchar(1) NULL,
+    PREMATUREBIRTH varchar(1) NULL,
+    NEONATALDEATH varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    DIABETESMELLITUS varchar(1) NULL,
+    GESTATIONALDIABETES varchar(1) NULL,
+    PREECLAMPSIA varchar(1) NULL,
+    PRIMARY KEY (STATEWICID)
+);
+
+-- ======== 056_WIC
+
+-- ACCESSLEVEL: WIC/Security/Mapping/AccessLevelMapping.vb
+CREATE TABLE ACCESSLEVEL (
+    ACCESSLEVELID int NOT NULL,
+    DESCRIPTION varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ACCESSLEVELID)
+);
+
+-- FEATURE: WIC/Security/Mapping/FeatureMapping.vb
+CREATE TABLE FEATURE (
+    FEATUREID int NOT NULL,
+    DESCRIPTION varchar(255) NULL,
+    FEATUREGROUP varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FEATUREID)
+);
+
+-- LOCATION: WIC/Security/Mapping/LocationListItemMapping.vb
+CREATE TABLE LOCATION (
+    LocationID int NOT NULL,
+    ServiceSiteID varchar(3) NULL,
+    AgencyID varchar(3) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (LocationID)
+);
+
+-- MacAddress: WIC/Security/Mapping/MacAddressMapping.vb
+CREATE TABLE MacAddress (
+    MacAddressID int NOT NULL,
+    Address varchar(17) NULL,
+    PRIMARY KEY (MacAddressID)
+);
+
+-- PasswordDictionary: WIC/Security/Mapping/PasswordDictionaryWordMapping.vb
+CREATE TABLE PasswordDictionary (
+    PasswordDictionaryID int NOT NULL,
+    DictionaryWord varchar(16) NULL,
+    PRIMARY KEY (PasswordDictionaryID)
+);
+
+-- PasswordHistory: WIC/Security/Mapping/PasswordHistoryMapping.vb
+CREATE TABLE PasswordHistory (
+    PasswordHistoryID int NOT NULL,
+    UserID varchar(20) NULL,
+    Password varchar(50) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    PRIMARY KEY (PasswordHistoryID)
+);
+
+-- PERMISSION: WIC/Security/Mapping/PermissionMapping.vb
+CREATE TABLE PERMISSION (
+    PERMISSIONID int NOT NULL,
+    ACCESSLEVELID int NULL,
+    FEATUREID int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PERMISSIONID)
+);
+
+-- REMOTEMACHINE: WIC/Security/Mapping/RemoteMachineMapping.vb
+CREATE TABLE REMOTEMACHINE (
+    MACHINEID varchar(100) NOT NULL,
+    DESCRIPTION varchar(100) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    CONSIGNMENTBLOCKSIZE int NULL,
+    CONSIGNMENTTHRESHOLD int NULL,
+    FORCEDCHECKIN varchar(1) NULL,
+    Approved varchar(1) NULL,
+    PRIMARY KEY (MACHINEID)
+);
+
+-- Role: WIC/Security/Mapping/RoleMapping.vb, WIC/Security/Mapping/SystemRoleMapping.vb
+CREATE TABLE Role (
+    RoleID int NOT NULL,
+    RoleName varchar(50) NULL,
+    DESCRIPTION varchar(135) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (RoleID)
+);
+
+-- ROLEPERMISSION: WIC/Security/Mapping/RolePermissionMapping.vb
+CREATE TABLE ROLEPERMISSION (
+    PERMISSIONID int NOT NULL,
+    ROLEID int NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PERMISSIONID, ROLEID)
+);
+
+-- SYSTEMACCESSLOG: WIC/Security/Mapping/AccessLogItemMapping.vb
+CREATE TABLE SYSTEMACCESSLOG (
+    LOGENTRYID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    USERID varchar(20) NULL,
+    APPLICATIONSTART varchar(4) NULL,
+    APPLICATIONEND varchar(4) NULL,
+    DATEUSED datetime NULL,
+    APPLICATIONNAME varchar(50) NULL,
+    MACHINEID varchar(100) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (LOGENTRYID)
+);
+
+-- USERLOCATIONROLE: RALRIVEL/Security/Mapping/UserLocationRoleMapping.vb
+CREATE TABLE USERLOCATIONROLE (
+    LOCATIONID int NOT NULL,
+    ROLEID int NOT NULL,
+    USERID varchar(255) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (LOCATIONID, ROLEID, USERID)
+);
+
+-- V_ALLLOCATIONS (a view in the product; a table here): WIC/Security/Mapping/LocationMapping.vb
+CREATE TABLE V_ALLLOCATIONS (
+    LocationID int NOT NULL,
+    ServiceSiteID varchar(3) NOT NULL,
+    AgencyID varchar(3) NULL,
+    AgencyName varchar(40) NULL,
+    ClinicName varchar(40) NULL,
+    CheckoutUser varchar(20) NULL,
+    LocationName varchar(80) NULL,
+    LocationIsClinic varchar(1) NULL,
+    PRIMARY KEY (LocationID, ServiceSiteID)
+);
+
+-- V_CLINICLOCATIONS (a view in the product; a table here): WIC/Security/Mapping/ClinicListItemMapping.vb
+CREATE TABLE V_CLINICLOCATIONS (
+    AGENCYId varchar(3) NULL,
+    SERVICESITENAME varchar(50) NULL,
+    SERVICESITEID varchar(3) NULL,
+    LOCATIONID int NULL
+);
+
+-- V_PERMISSIONS (a view in the product; a table here): WIC/Security/Mapping/PermissionListItemMapping.vb
+CREATE TABLE V_PERMISSIONS (
+    PERMISSIONID int NULL,
+    ACCESSLEVELID int NULL,
+    FEATUREID int NULL,
+    FEATUREDESCRIPTION varchar(255) NULL,
+    ACCESSDESCRIPTION varchar(255) NULL
+);
+
+-- V_ROLEPERMISSION (a view in the product; a table here): WIC/Security/Mapping/FeaturePermissionListItemMapping.vb
+CREATE TABLE V_ROLEPERMISSION (
+    PermissionID int NULL,
+    AccessLevelID int NULL,
+    FeatureID int NULL,
+    FeatureDescription varchar(255) NULL,
+    AccessDescription varchar(255) NULL,
+    FeatureGroup varchar(255) NULL
+);
+
+-- V_STAFFINGASSIGNMENTS (a view in the product; a table here): WIC/Security/Mapping/UserLocationRoleItemMapping.vb
+CREATE TABLE V_STAFFINGASSIGNMENTS (
+    USERID varchar(20) NOT NULL,
+    LOCATIONID int NULL,
+    CLINICNAME varchar(255) NULL,
+    ROLEID int NULL,
+    ROLENAME varchar(50) NULL,
+    PRIMARY KEY (USERID)
+);
+
+-- V_USERLOCATIONS (a view in the product; a table here): WIC/Security/Mapping/UserLocationMapping.vb
+CREATE TABLE V_USERLOCATIONS (
+    LocationID int NOT NULL,
+    ServiceSiteID varchar(3) NULL,
+    AgencyID varchar(3) NULL,
+    UserID varchar(20) NULL,
+    CheckoutUser varchar(10) NULL,
+    PRIMARY KEY (LocationID)
+);
+
+-- ======== 059_WICVendor
+
+-- ABUSE: Mapping/AbuseMapping.vb
+CREATE TABLE ABUSE (
+    ABUSEID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    MONITORAREAID varchar(3) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ABUSEID)
+);
+
+-- ACTIONDATES: Mapping/ActionDateMapping.vb
+CREATE TABLE ACTIONDATES (
+    EVENTFOLLOWUPID int NOT NULL,
+    DAYS int NULL,
+    PRIMARY KEY (EVENTFOLLOWUPID)
+);
+
+-- APPEAL: Mapping/AppealMapping.vb
+CREATE TABLE APPEAL (
+    APPEALID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    APPEALTYPE varchar(3) NULL,
+    FILEDDATE datetime NULL,
+    COMMENTS varchar(4000) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (APPEALID)
+);
+
+-- APPLICANT: Mapping/ApplicantMapping.vb
+CREATE TABLE APPLICANT (
+    APPLICANTID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    WAITINGLISTDATE datetime NULL,
+    APPLICATIONSENTDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (APPLICANTID)
+);
+
+-- APPLICATIONRECEIVED: Mapping/ReceivedApplicationMapping.vb
+CREATE TABLE APPLICATIONRECEIVED (
+    APPLICATIONRECEIVEDID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    POSTMARKFAXDATE datetime NULL,
+    RECEIVEDDATE datetime NULL,
+    COMPLETED varchar(1) NULL,
+    RETURNEDUNDELIVERABLE varchar(1) NULL,
+    RETURNEDREASON varchar(2) NULL,
+    REASONINCOMPLETE varchar(2) NULL,
+    NOTES varchar(4000) NULL,
+    ACTIONDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (APPLICATIONRECEIVEDID)
+);
+
+-- APPOTHERQUESTIONRESPONSE: AppOtherQuestion.vb, Mapping/AppOtherQuestionWithCaptionMapping.vb
+CREATE TABLE APPOTHERQUESTIONRESPONSE (
+    FOLLOWUPACTIVITYID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    VQSOTHERQUESTIONID int NULL,
+    RESPONSE varchar(4000) NULL,
+    PRIMARY KEY (FOLLOWUPACTIVITYID)
+);
+
+-- APPOTHERWICPROGRAMSERVED: AppOtherWicProgramServed.vb
+CREATE TABLE APPOTHERWICPROGRAMSERVED (
+    FOLLOWUPACTIVITYID int NOT NULL,
+    PRIMARY KEY (FOLLOWUPACTIVITYID)
+);
+
+-- APPOWNER: AppOwner.vb
+CREATE TABLE APPOWNER (
+    FOLLOWUPACTIVITYID int NOT NULL,
+    OWNERID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    SALUTATION varchar(10) NULL,
+    LASTNAME varchar(30) NULL,
+    FIRSTNAME varchar(30) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    ADDRESS1 varchar(50) NULL,
+    ADDRESS2 varchar(50) NULL,
+    CITY varchar(30) NULL,
+    STATECODE varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    TELEPHONE varchar(10) NULL,
+    SSN varchar(9) NULL,
+    NONWICSTORESCOUNT varchar(5) NULL,
+    WICSTORESCOUNT varchar(5) NULL,
+    PRIMARY KEY (FOLLOWUPACTIVITYID, OWNERID)
+);
+
+-- APPSTOREHOURS: AppStoreHours.vb
+CREATE TABLE APPSTOREHOURS (
+    FOLLOWUPACTIVITYID int NOT NULL,
+    PRIMARY KEY (FOLLOWUPACTIVITYID)
+);
+
+-- APPVENDOR: AppVendor.vb
+CREATE TABLE APPVENDOR (
+    FOLLOWUPACTIVITYID int NOT NULL,
+    PRIMARY KEY (FOLLOWUPACTIVITYID)
+);
+
+-- APPVENDORLAASSOCIATION: AppVendorAgency.vb
+CREATE TABLE APPVENDORLAASSOCIATION (
+    FOLLOWUPACTIVITYID int NOT NULL,
+    PRIMARY KEY (FOLLOWUPACTIVITYID)
+);
+
+-- APPVENDORSSASSOCIATION: AppVendorClinicAssocation.vb
+CREATE TABLE APPVENDORSSASSOCIATION (
+    FOLLOWUPACTIVITYID int NOT NULL,
+    PRIMARY KEY (FOLLOWUPACTIVITYID)
+);
+
+-- ClosingFollowupActivity: Mapping/ClosingFollowupActivityMapping.vb
+CREATE TABLE ClosingFollowupActivity (
+    OpeningTypeID int NOT NULL,
+    ClosingTypeID int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    Type int NULL,
+    PRIMARY KEY (OpeningTypeID)
+);
+
+-- COMPLAINT: Mapping/ComplaintMapping.vb
+CREATE TABLE COMPLAINT (
+    COMPLAINTID int NOT NULL,
+    RECEIVEDDATE datetime NULL,
+    INCIDENTDATE datetime NULL,
+    COMPLAINTTYPEID int NULL,
+    VENDORID varchar(6) NULL,
+    HIGHRISK varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    FOLLOWUPUSERID varchar(20) NULL,
+    COMPLAINTDESCRIPTION varchar(4000) NULL,
+    USERID varchar(20) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (COMPLAINTID)
+);
+
+-- COMPLAINTTYPE: Mapping/ComplaintTypeMapping.vb
+CREATE TABLE COMPLAINTTYPE (
+    COMPLAINTTYPEID int NOT NULL,
+    DESCRIPTION varchar(60) NULL,
+    SORTVALUE int NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    PRIMARY KEY (COMPLAINTTYPEID)
+);
+
+-- COMPLIANCEBUY: Mapping/ComplianceBuyMapping.vb
+CREATE TABLE COMPLIANCEBUY (
+    COMPLIANCEBUYID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    PROGRAMCODE varchar(1) NULL,
+    STATEWICID varchar(8) NULL,
+    FIRSTNAME varchar(20) NULL,
+    LASTNAME varchar(25) NULL,
+    FIRSTDATETOUSE datetime NULL,
+    LASTDATETOUSE datetime NULL,
+    DATEOFBIRTH datetime NULL,
+    AUTHREPLASTNAME varchar(25) NULL,
+    AUTHREPFIRSTNAME varchar(20) NULL,
+    AUTHREPMIDDLEINITIAL varchar(1) NULL,
+    WICSTATUS varchar(1) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    ACTIONDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    ComplianceBuyInvestigatorID int NULL,
+    ComplianceBuyPackageID int NULL,
+    IssuanceFrequency varchar(1) NULL,
+    PRIMARY KEY (COMPLIANCEBUYID)
+);
+
+-- COMPLIANCEBUYLISTCHECK: Mapping/ComplianceBuyListCheckMapping.vb
+CREATE TABLE COMPLIANCEBUYLISTCHECK (
+    COMPLIANCEBUYLISTID int NOT NULL,
+    SERIALNO varchar(8) NOT NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (COMPLIANCEBUYLISTID, SERIALNO)
+);
+
+-- COMPLIANCEBUYPARTICIPANT: Mapping/ComplianceBuyParticipantMapping.vb
+CREATE TABLE COMPLIANCEBUYPARTICIPANT (
+    STATEWICID varchar(8) NOT NULL,
+    FIRSTNAME varchar(20) NULL,
+    LASTNAME varchar(25) NULL,
+    DATEOFBIRTH datetime NULL,
+    WICSTATUS varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    PRIMARY KEY (STATEWICID)
+);
+
+-- CORPORATEPARENT: Mapping/CorporateParentMapping.vb
+CREATE TABLE CORPORATEPARENT (
+    CORPORATEPARENTID int NOT NULL,
+    NAME varchar(50) NULL,
+    TELEPHONE varchar(10) NULL,
+    FEDERALTAXNUMBER varchar(10) NULL,
+    USECORPPARENTBANKACCOUNT varchar(1) NULL,
+    BANKNAME varchar(50) NULL,
+    BANKTRANSITNUMBER varchar(25) NULL,
+    BANKACCOUNTNUMBER varchar(25) NULL,
+    HEADQUARTERID varchar(9) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    EMAILADDRESS varchar(100) NULL,
+    FAXNBR varchar(10) NULL,
+    PRIMARY KEY (CORPORATEPARENTID)
+);
+
+-- CorrectiveAction: Mapping/CorrectiveActionMapping.vb
+CREATE TABLE CorrectiveAction (
+    CorrectiveActionID int NOT NULL,
+    PlanDate datetime NULL,
+    ExternalID varchar(10) NULL,
+    VendorID varchar(6) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CorrectiveActionID)
+);
+
+-- CorrectiveActionPlan: Mapping/CorrectiveActionPlanMapping.vb
+CREATE TABLE CorrectiveActionPlan (
+    CorrectiveActionPlanID int NOT NULL,
+    PlanDate datetime NULL,
+    Comments varchar(4000) NULL,
+    VendorID varchar(6) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CorrectiveActionPlanID)
+);
+
+-- DENIAL: Mapping/DenialMapping.vb
+CREATE TABLE DENIAL (
+    DENIALID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    FINALDATE datetime NULL,
+    FIRSTLETTERSENTDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DENIALID)
+);
+
+-- DENIALREASON: Mapping/DenialReasonMapping.vb
+CREATE TABLE DENIALREASON (
+    DENIALID int NOT NULL,
+    DENIALREASON varchar(3) NOT NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DENIALID, DENIALREASON)
+);
+
+-- EducationalBuy: EbtManager.vb
+CREATE TABLE EducationalBuy (
+    EducationalBuyID int NOT NULL,
+    VendorID varchar(6) NULL,
+    EducationalBuyDate datetime NULL,
+    FoodInstrumentID int NULL,
+    StaffID varchar(20) NULL,
+    Cashier varchar(50) NULL,
+    NoteText varchar(4000) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EducationalBuyID)
+);
+
+-- EVENT: Mapping/VendorEventMapping.vb
+CREATE TABLE EVENT (
+    EVENTID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    UPDATERECORD varchar(1) NULL,
+    DESCRIPTION varchar(70) NULL,
+    STARTDATE datetime NULL,
+    TYPE int NULL,
+    SANCTIONPOINTS int NULL,
+    USERID varchar(20) NULL,
+    APPLYUPTO datetime NULL,
+    ACTIONDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    SUBTYPE int NULL,
+    PRIMARY KEY (EVENTID)
+);
+
+-- EVENTRELATIONSHIP: Mapping/EventRelationshipMapping.vb
+CREATE TABLE EVENTRELATIONSHIP (
+    EVENTID int NOT NULL,
+    FOLLOWUPACTIVITYID int NOT NULL,
+    EVENTTYPE int NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EVENTID, FOLLOWUPACTIVITYID)
+);
+
+-- FINALDISPOSITION: Mapping/FinalDispositionMapping.vb
+CREATE TABLE FINALDISPOSITION (
+    FINALDISPOSITIONID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    FINALDISPOSITIONDATE datetime NULL,
+    OUTCOME varchar(2) NULL,
+    REMOVEDSANCTIONPOINTS varchar(1) NULL,
+    POINTSREMOVED int NULL,
+    COMMENTS varchar(4000) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FINALDISPOSITIONID)
+);
+
+-- FINE: Mapping/FineMapping.vb
+CREATE TABLE FINE (
+    FINEID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    RECEIVEDDATE datetime NULL,
+    RECEIVEDAMOUNT int NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FINEID)
+);
+
+-- FIRSTDENIALLETTERRETURNED: Mapping/FirstDenialLetterReturnedMapping.vb
+CREATE TABLE FIRSTDENIALLETTERRETURNED (
+    FIRSTDENIALLETTERRETURNEDID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    FIRSTLETTERRETURNDATE datetime NULL,
+    FIRSTLETTERRETURNREASON varchar(3) NULL,
+    SECONDLETTERSENTDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FIRSTDENIALLETTERRETURNEDID)
+);
+
+-- FOLLOWUPACTIVITY: Mapping/FollowupActivityMapping.vb
+CREATE TABLE FOLLOWUPACTIVITY (
+    FOLLOWUPACTIVITYID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    STARTDATE datetime NULL,
+    TYPE int NULL,
+    SANCTIONPOINTS int NULL,
+    ACTIONDATE datetime NULL,
+    APPLYUPTO datetime NULL,
+    USERID varchar(20) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    DESCRIPTION varchar(70) NULL,
+    SUBTYPE int NULL,
+    PRIMARY KEY (FOLLOWUPACTIVITYID)
+);
+
+-- FOLLOWUPRELATIONSHIP: Mapping/FollowupRelationshipMapping.Vb
+CREATE TABLE FOLLOWUPRELATIONSHIP (
+    PARENTFOLLOWUPACTIVITYID int NOT NULL,
+    CHILDFOLLOWUPACTIVITYID int NOT NULL,
+    CHILDFOLLOWUPACTIVITYTYPE int NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PARENTFOLLOWUPACTIVITYID, CHILDFOLLOWUPACTIVITYID)
+);
+
+-- HEARING: Mapping/HearingMapping.Vb
+CREATE TABLE HEARING (
+    HEARINGID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    RESCHEDULED varchar(1) NULL,
+    HEARINGDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (HEARINGID)
+);
+
+-- HighRiskAnalysisResults: Mapping/HighRiskAnalysisResultsMapping.vb
+CREATE TABLE HighRiskAnalysisResults (
+    HighRiskAnalysisResultsID int NOT NULL,
+    VendorID varchar(6) NULL,
+    AnalysisDate datetime NULL,
+    HighRiskScore varchar(1) NULL,
+    TipAnalysis varchar(1) NULL,
+    FiscalYear varchar(4) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDTTM datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDTTM datetime NULL,
+    PRIMARY KEY (HighRiskAnalysisResultsID)
+);
+
+-- HighRiskAnalysisResultsDetails: Mapping/HighRiskAnalysisResultsDetailsMapping.vb
+CREATE TABLE HighRiskAnalysisResultsDetails (
+    HighRiskAnalysisResultsDetailsID int NOT NULL,
+    HighRiskAnalysisResultsID int NULL,
+    AutoAssign varchar(1) NULL,
+    Operator varchar(10) NULL,
+    Value decimal(18,2) NULL,
+    Factor decimal(18,2) NULL,
+    Include varchar(1) NULL,
+    RiskScore decimal(18,2) NULL,
+    PRIMARY KEY (HighRiskAnalysisResultsDetailsID)
+);
+
+-- HighRiskCriteria: Mapping/HighRiskCriteriaMapping.vb
+CREATE TABLE HighRiskCriteria (
+    HighRiskCriteriaID int NOT NULL,
+    Name varchar(100) NULL,
+    AutoAssign varchar(1) NULL,
+    Operator varchar(10) NULL,
+    Value decimal(18,2) NULL,
+    Tip varchar(4) NULL,
+    Factor decimal(18,2) NULL,
+    Include varchar(1) NULL,
+    SortOrder int NULL,
+    Description varchar(1000) NULL,
+    Description2 varchar(200) NULL,
+    ValueFormat varchar(20) NULL,
+    DefaultValue decimal(18,2) NULL,
+    PRIMARY KEY (HighRiskCriteriaID)
+);
+
+-- HighRiskCriteriaVendorManualSet: Mapping/HighRiskCriteriaVendorManualSetMapping.vb
+CREATE TABLE HighRiskCriteriaVendorManualSet (
+    HighRiskCriteriaID int NOT NULL,
+    VENDORID varchar(6) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (HighRiskCriteriaID, VENDORID)
+);
+
+-- INTERVIEWEDREP: Mapping/InterviewedRepMapping.vb
+CREATE TABLE INTERVIEWEDREP (
+    INTERVIEWEDREPID int NOT NULL,
+    MONITORINGVISITID int NOT NULL,
+    TITLE varchar(20) NULL,
+    FIRSTNAME varchar(20) NULL,
+    LASTNAME varchar(25) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (INTERVIEWEDREPID, MONITORINGVISITID)
+);
+
+-- InvAudit: Mapping/InvAuditMapping.vb
+CREATE TABLE InvAudit (
+    InvAuditID int NOT NULL,
+    FirstVisit varchar(1) NULL,
+    UserId varchar(20) NULL,
+    AuditDate datetime NULL,
+    Deliveries varchar(100) NULL,
+    Deposits varchar(100) NULL,
+    LastDepositDate datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    EventID int NULL,
+    VENDORID varchar(6) NULL,
+    CompletedDate datetime NULL,
+    CompletedFollowupID int NULL,
+    UseUPC varchar(1) NULL,
+    PRIMARY KEY (InvAuditID)
+);
+
+-- InvAuditEntry: Mapping/InvAuditEntryMapping.vb
+CREATE TABLE InvAuditEntry (
+    InvAuditEntryID int NOT NULL,
+    InvAuditID int NULL,
+    DistributionItemID int NULL,
+    UPCCode varchar(20) NULL,
+    Price decimal(18,2) NULL,
+    ShelfCnt int NULL,
+    StorageCnt int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (InvAuditEntryID)
+);
+
+-- InvAuditFI: Mapping/InvAuditFIMapping.vb
+CREATE TABLE InvAuditFI (
+    InvAuditFIID int NOT NULL,
+    InvAuditID int NULL,
+    SerialNo varchar(8) NULL,
+    RecType int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (InvAuditFIID)
+);
+
+-- InvAuditInvoice: Mapping/InvAuditInvoiceMapping.vb
+CREATE TABLE InvAuditInvoice (
+    InvAuditInvoiceID int NOT NULL,
+    InvAuditID int NULL,
+    DistributionItemID int NULL,
+    UPCCode varchar(20) NULL,
+    Wholesaler varchar(25) NULL,
+    QtyReceived int NULL,
+    UnitPrice decimal(18,2) NULL,
+    Comments varchar(200) NULL,
+    DateReceived datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (InvAuditInvoiceID)
+);
+
+-- LETTER: Mapping/LetterMapping.vb
+CREATE TABLE LETTER (
+    LETTERID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    DESCRIPTION varchar(70) NULL,
+    LETTERTYPE varchar(3) NULL,
+    MANUALLYGENERATED varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    ACTIONDATE datetime NULL,
+    FILENAME varchar(35) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (LETTERID)
+);
+
+-- MAILMERGEFIELDS: Mapping/MailMergeFieldsMapping.vb
+CREATE TABLE MAILMERGEFIELDS (
+    ALIAS varchar(100) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL
+);
+
+-- MONITORAREA: Mapping/MonitorAreaMapping.vb
+CREATE TABLE MONITORAREA (
+    MONITORAREAID varchar(3) NOT NULL,
+    DESCRIPTION varchar(135) NULL,
+    SORTVALUE int NULL,
+    ACTIVE varchar(1) NULL,
+    VIOLATIONTYPEID varchar(3) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MONITORAREAID)
+);
+
+-- MONITORINGAREA: Mapping/MonitoringAreaMapping.vb
+CREATE TABLE MONITORINGAREA (
+    MONITORINGVISITID int NOT NULL,
+    DESCRIPTIONCODE varchar(3) NOT NULL,
+    RESULTSOK varchar(1) NULL,
+    ABUSENOTED varchar(1) NULL,
+    TECHNICALASSISTANCE varchar(1) NULL,
+    NOTAUDITED varchar(1) NULL,
+    SEENOTES varchar(1) NULL,
+    OUTCOMEDESCRIBED varchar(1) NULL,
+    OUTCOMEOBSERVED varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    VIOLATIONID int NULL,
+    ABUSEID int NULL,
+    ViolationFound varchar(1) NULL,
+    PRIMARY KEY (MONITORINGVISITID, DESCRIPTIONCODE)
+);
+
+-- MONITORINGVISIT: Mapping/MonitoringVisitMapping.vb
+CREATE TABLE MONITORINGVISIT (
+    MONITORINGVISITID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    MonitorResourceID int NULL,
+    VISITDATE datetime NULL,
+    RECOMMENDCOMPBUY varchar(1) NULL,
+    PHYSICALLYONSITE varchar(1) NULL,
+    COMMENTS varchar(4000) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    APPLYHIGHRISKCRITERIA varchar(1) NULL,
+    HIGHRISKCRITERIAID int NULL,
+    PRIMARY KEY (MONITORINGVISITID)
+);
+
+-- MONITORINGVISITREASON: Mapping/MonitoringVisitReasonMapping.vb
+CREATE TABLE MONITORINGVISITREASON (
+    MONITORINGVISITID int NOT NULL,
+    REASONCODE varchar(3) NOT NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MONITORINGVISITID, REASONCODE)
+);
+
+-- OTHEROWNERSHIPSTRUCTURE: Mapping/OtherOwnershipStructureMapping.vb
+CREATE TABLE OTHEROWNERSHIPSTRUCTURE (
+    OTHEROWNERSHIPSTRUCTUREID int NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    PRIMARY KEY (OTHEROWNERSHIPSTRUCTUREID)
+);
+
+-- OTHERQUESTIONRESPONSE: Mapping/OtherQuestionMapping.vb
+CREATE TABLE OTHERQUESTIONRESPONSE (
+    VENDORID varchar(6) NOT NULL,
+    VQSOTHERQUESTIONID int NULL,
+    RESPONSE varchar(4000) NULL,
+    SURVEYID int NULL,
+    PRIMARY KEY (VENDORID)
+);
+
+-- OTHERWICPROGRAM: Mapping/OtherWicProgramMapping.vb
+CREATE TABLE OTHERWICPROGRAM (
+    OTHERWICPROGRAMID int NOT NULL,
+    NAME varchar(60) NULL,
+    ADDRESS1 varchar(50) NULL,
+    ADDRESS2 varchar(50) NULL,
+    CITY varchar(30) NULL,
+    STATECD varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    TELEPHONE1 varchar(10) NULL,
+    TELEPHONE2 varchar(10) NULL,
+    EMAILADDRESS varchar(100) NULL,
+    CONTACTNAME varchar(50) NULL,
+    SORTVALUE int NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (OTHERWICPROGRAMID)
+);
+
+-- OTHERWICPROGRAMSERVED: Mapping/OtherWicProgramsServedListItemMapping.vb
+CREATE TABLE OTHERWICPROGRAMSERVED (
+    VENDORID varchar(6) NOT NULL,
+    OTHERWICPROGRAMID int NOT NULL,
+    PRIMARY KEY (VENDORID, OTHERWICPROGRAMID)
+);
+
+-- PEERGROUP: Mapping/PeerGroupIdMapping.vb, Mapping/PeerGroupMapping.vb
+CREATE TABLE PEERGROUP (
+    PEERGROUP int NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    PERCENTOVER varchar(2) NULL,
+    BILLINGPERCENT int NULL,
+    PERCENTOVERFORMULA int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    ISOVER50 varchar(1) NULL,
+    PRIMARY KEY (PEERGROUP)
+);
+
+-- PEERGROUPFOODITEMHISTORY: Mapping/PeerGroupFoodItemHistoryMapping.vb
+CREATE TABLE PEERGROUPFOODITEMHISTORY (
+    PEERGROUP varchar(2) NOT NULL,
+    DISTRIBUTIONITEMID int NOT NULL,
+    CHANGEDTTIME varchar(20) NOT NULL,
+    AVERAGEPRICE decimal(18,2) NULL,
+    OVERRIDEPRICE decimal(18,2) NULL,
+    MAXPRICE decimal(18,2) NULL,
+    FOODBASKET varchar(1) NULL,
+    FOODBASKETQTY int NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PEERGROUP, DISTRIBUTIONITEMID, CHANGEDTTIME)
+);
+
+-- PROBATION: Mapping/ProbationMapping.vb
+CREATE TABLE PROBATION (
+    PROBATIONID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    STARTDATE datetime NULL,
+    ENDDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PROBATIONID)
+);
+
+-- PROBATIONREASON: Mapping/ProbationReasonMapping.vb
+CREATE TABLE PROBATIONREASON (
+    PROBATIONID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    REASONCODE varchar(3) NOT NULL,
+    UPDATERECORD varchar(1) NULL,
+    PRIMARY KEY (PROBATIONID, REASONCODE)
+);
+
+-- REDEMPTIONHISTORY: Mapping/FiscalYearMapping.vb, Mapping/RedemptionHistoryItemMapping.vb
+CREATE TABLE REDEMPTIONHISTORY (
+    VENDORID varchar(6) NOT NULL,
+    YEAR varchar(6) NULL,
+    MONTHOFREDEMPTION varchar(6) NOT NULL,
+    NUMFIREDEEMED int NULL,
+    AMOUNTOFFIREDEEMED decimal(18,2) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORID, MONTHOFREDEMPTION)
+);
+
+-- REINSTATE: Mapping/ReinstateMapping.vb
+CREATE TABLE REINSTATE (
+    REINSTATEID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    REINSTATEDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (REINSTATEID)
+);
+
+-- RESOLVEDCOMPLAINT: Mapping/ResolvedComplaintMapping.vb
+CREATE TABLE RESOLVEDCOMPLAINT (
+    RESOLVEDCOMPLAINTID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    RESOLVEDDATE datetime NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    PRIMARY KEY (RESOLVEDCOMPLAINTID)
+);
+
+-- RETURNEDCOMPLIANCEBUY: Mapping/ReturnedComplianceBuyMapper.vb
+CREATE TABLE RETURNEDCOMPLIANCEBUY (
+    RETURNEDID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    COMMENTS varchar(4000) NULL,
+    MEETINGDATE datetime NULL,
+    MEETINGTIME varchar(4) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (RETURNEDID)
+);
+
+-- RETURNEDCOMPLIANCEBUYFI: Mapping/ReturnedComplianceBuyMapper.vb
+CREATE TABLE RETURNEDCOMPLIANCEBUYFI (
+    RETURNEDCOMPLIANCEBUYFIID int NOT NULL,
+    RETURNEDCOMPLIANCEBUYID int NULL,
+    FOODINSTRUMENTID int NULL,
+    SEQUENCE int NULL,
+    VENDORID varchar(6) NULL,
+    PROGRAMCODE varchar(1) NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    SERIALNO varchar(8) NULL,
+    RETURNEDSTATUS varchar(2) NULL,
+    USEDDATE datetime NULL,
+    BANKDATE datetime NULL,
+    REDEEMEDAMOUNT decimal(18,2) NULL,
+    SHELFAMOUNT decimal(18,2) NULL,
+    PURCHASEAMOUNT decimal(18,2) NULL,
+    SCANNERAMOUNT decimal(18,2) NULL,
+    ACTIONDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    FROMOUTSIDEOFSYSTEM varchar(1) NULL,
+    OUTSIDEENTITY varchar(50) NULL,
+    FoodDisposition int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    INVESTIGATORID int NULL,
+    PRIMARY KEY (RETURNEDCOMPLIANCEBUYFIID)
+);
+
+-- RETURNEDCOMPLIANCEBUYVIOLATION: Mapping/ReturnedComplianceBuyMapper.vb
+CREATE TABLE RETURNEDCOMPLIANCEBUYVIOLATION (
+    VIOLATIONID int NULL,
+    RETURNEDCOMPLIANCEBUYFIID int NOT NULL,
+    VIOLATIONTYPE varchar(3) NOT NULL,
+    VENDORID varchar(6) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (RETURNEDCOMPLIANCEBUYFIID, VIOLATIONTYPE)
+);
+
+-- RETURNEDFI: Mapping/ReturnedComplianceBuyMapper.vb
+CREATE TABLE RETURNEDFI (
+    RETURNEDFIBUNDLEID int NOT NULL,
+    FOODINSTRUMENTID int NOT NULL,
+    ISSUEDDATE datetime NULL,
+    PRINTEDFDTU datetime NULL,
+    ORIGINALPAYAMOUNT decimal(18,2) NULL,
+    ADJUSTEDPAYAMOUNT decimal(18,2) NULL,
+    REASONDENIED varchar(3) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (RETURNEDFIBUNDLEID, FOODINSTRUMENTID)
+);
+
+-- RETURNEDFIBUNDLE: Mapping/ReturnedCheckBundleMapping.vb
+CREATE TABLE RETURNEDFIBUNDLE (
+    RETURNEDFIBUNDLEID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    RECEIVEDDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (RETURNEDFIBUNDLEID)
+);
+
+-- SANCTION: Mapping/SanctionMapping.vb
+CREATE TABLE SANCTION (
+    SANCTIONID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    OCCURREDDATE datetime NULL,
+    TYPE varchar(3) NULL,
+    AMOUNTASSESSED decimal(18,2) NULL,
+    USERID varchar(20) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    FEDERAL varchar(1) NULL,
+    POINTS int NULL,
+    DAYS int NULL,
+    PRIMARY KEY (SANCTIONID)
+);
+
+-- SECONDDENIALLETTERRETURNED: Mapping/SecondDenialLetterReturnedMapping.vb
+CREATE TABLE SECONDDENIALLETTERRETURNED (
+    SECONDDENIALLETTERRETURNEDID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    SECONDLETTERRETURNDATE datetime NULL,
+    SECONDLETTERRETURNREASON varchar(3) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SECONDDENIALLETTERRETURNEDID)
+);
+
+-- SIGNATUREPAGE: Mapping/SignaturePageMapping.vb
+CREATE TABLE SIGNATUREPAGE (
+    SIGNATUREPAGEID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    RETURNEDDATE datetime NULL,
+    AGREEMENTSENT datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SIGNATUREPAGEID)
+);
+
+-- SPECIALTRAINING: Mapping/SpecialTrainingItemMapping.vb, Mapping/SpecialTrainingMapping.vb
+CREATE TABLE SPECIALTRAINING (
+    SPECIALTRAININGID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    SCHEDULEDDATE datetime NULL,
+    SPECIALTRAININGTYPE varchar(3) NULL,
+    COMMENTS varchar(4000) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SPECIALTRAININGID)
+);
+
+-- STAMPISSUANCE: Mapping/StampIssuanceMapping.vb
+CREATE TABLE STAMPISSUANCE (
+    STAMPISSUANCEID int NOT NULL,
+    ISSUEDDATE datetime NULL,
+    EFFECTIVEDATE datetime NULL,
+    VENDORID varchar(6) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STAMPISSUANCEID)
+);
+
+-- STAMPREPLACEMENT: Mapping/StampReplacementItemMapping.vb
+CREATE TABLE STAMPREPLACEMENT (
+    REPLACESTAMPID int NOT NULL,
+    BANKTERMDATE datetime NULL,
+    DEACTIVATEDATE datetime NULL,
+    RETURNEDREASON varchar(3) NULL,
+    OLDSTAMPNUMBER varchar(7) NULL,
+    ISSUEDDATE datetime NULL,
+    BANKEFFECTIVEDATE datetime NULL,
+    NEWSTAMPNUMBER varchar(7) NULL,
+    VENDORID varchar(6) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (REPLACESTAMPID)
+);
+
+-- STAMPRETURNED: Mapping/StampReturnedMapping.vb
+CREATE TABLE STAMPRETURNED (
+    STAMPRETURNEDID int NOT NULL,
+    STAMPNUMBER varchar(7) NULL,
+    VENDORID varchar(6) NULL,
+    STAMPRETURNEDDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STAMPRETURNEDID)
+);
+
+-- STOREHOURS: Mapping/StoreHoursMapping.vb
+CREATE TABLE STOREHOURS (
+    VENDORID varchar(6) NOT NULL,
+    MONDAYOPEN varchar(4) NULL,
+    MONDAYCLOSE varchar(4) NULL,
+    TUESDAYOPEN varchar(4) NULL,
+    TUESDAYCLOSE varchar(4) NULL,
+    WEDNESDAYOPEN varchar(4) NULL,
+    WEDNESDAYCLOSE varchar(4) NULL,
+    THURSDAYOPEN varchar(4) NULL,
+    THURSDAYCLOSE varchar(4) NULL,
+    FRIDAYOPEN varchar(4) NULL,
+    FRIDAYCLOSE varchar(4) NULL,
+    SATURDAYOPEN varchar(4) NULL,
+    SATURDAYCLOSE varchar(4) NULL,
+    SUNDAYOPEN varchar(4) NULL,
+    SUNDAYCLOSE varchar(4) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORID)
+);
+
+-- STORETYPE: Mapping/StoreTypeMapping.vb
+CREATE TABLE STORETYPE (
+    STORETYPEID int NOT NULL,
+    DESCRIPTION varchar(40) NULL,
+    VENDORTYPE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STORETYPEID)
+);
+
+-- TELEPHONECALL: Mapping/TelephoneCallMapping.vb
+CREATE TABLE TELEPHONECALL (
+    TELEPHONECALLID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    CALLDATE datetime NULL,
+    COMMENTS varchar(4000) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UserID varchar(20) NULL,
+    Type varchar(3) NULL,
+    PRIMARY KEY (TELEPHONECALLID)
+);
+
+-- TERMDISQUALIFICATION: Mapping/TermDisqualificationMapping.vb
+CREATE TABLE TERMDISQUALIFICATION (
+    TERMDISQUALIFICATIONID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    TERMINATIONDATE datetime NULL,
+    BANKTERMDATE datetime NULL,
+    REASON varchar(3) NULL,
+    UPDATERECORD varchar(1) NULL,
+    ACTIONDATE datetime NULL,
+    DAYSDISQUALIFIED int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    REFERREDTOSNAP varchar(1) NULL,
+    PRIMARY KEY (TERMDISQUALIFICATIONID)
+);
+
+-- TERMINATESTAMP: Mapping/TerminateStampItemMapping.vb
+CREATE TABLE TERMINATESTAMP (
+    TERMINATESTAMPID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    DATEOFTERM datetime NULL,
+    BANKEFFECTIVEDATE datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (TERMINATESTAMPID)
+);
+
+-- TRAININGATTENDED: Mapping/TrainingAttendedItemMapping.vb
+CREATE TABLE TRAININGATTENDED (
+    TRAININGID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    TRAININGTYPE varchar(1) NULL,
+    DATEATTENDED datetime NULL,
+    ATTENDED varchar(1) NULL,
+    FISCALYEAR varchar(4) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (TRAININGID)
+);
+
+-- TRAININGSCHEDULED: Mapping/TrainingScheduledItemMapping.vb
+CREATE TABLE TRAININGSCHEDULED (
+    TRAININGID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    TRAININGTYPE varchar(1) NULL,
+    DATESCHEDULED datetime NULL,
+    FISCALYEAR varchar(4) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (TRAININGID)
+);
+
+-- USERESIGN: Mapping/UserSignatureMapping.vb
+CREATE TABLE USERESIGN (
+    USERID varchar(20) NOT NULL,
+    CSIGNATURE image NULL,
+    SHA512HASH image NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (USERID)
+);
+
+-- VENDOR: Mapping/VendorComboItemMapping.vb, Mapping/VendorComboItemMappingWithStatus.vb, Mapping/VendorIdMapping.vb, Mapping/VendorMapping.vb
+CREATE TABLE VENDOR (
+    VENDORID varchar(6) NOT NULL,
+    TRADENAME varchar(50) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    CURRENTSTATUS varchar(1) NULL,
+    PEERGROUP int NULL,
+    CORPORATEPARENTID int NULL,
+    USERID varchar(20) NULL,
+    OTHEROWNERSHIPSTRUCTUREID int NULL,
+    HEALTHCOUNTYCD varchar(3) NULL,
+    GROCERYSUPPLIERID int NULL,
+    PHARMACYWHOLESALERID int NULL,
+    MILKWHOLESALERID int NULL,
+    FORMULAWHOLESALERID int NULL,
+    CENSUSTRACT decimal(18,2) NULL,
+    TELEPHONE varchar(10) NULL,
+    DIRECTIONS varchar(4000) NULL,
+    STORETYPEID int NULL,
+    OPENREQUIREDHOURS varchar(1) NULL,
+    FEDERALTAXNUMBER varchar(10) NULL,
+    SQUAREFOOTAGE int NULL,
+    CHECKOUTREGISTERS int NULL,
+    CASHIERS int NULL,
+    ELECTRONICSCANNERS varchar(1) NULL,
+    RECOGNIZEWICFOODS varchar(1) NULL,
+    ANNUALGROSSSALES int NULL,
+    ANNUALFOODSALES decimal(18,2) NULL,
+    ANNUALNONFOODSALES decimal(18,2) NULL,
+    FSAUTHORIZATIONNUMBER varchar(15) NULL,
+    APPLICATIONPENDING varchar(1) NULL,
+    AUTHORIZATIONDATE datetime NULL,
+    KOSHERFOODS varchar(1) NULL,
+    HEALTHID varchar(8) NULL,
+    EBT varchar(1) NULL,
+    OWNERSHIPSTRUCTURE varchar(1) NULL,
+    OTHEROWNERSHIPSTRUCTURE varchar(1) NULL,
+    CURRENTAPPLICATION varchar(1) NULL,
+    STATESALESTAXNUMBER varchar(15) NULL,
+    BANKNAME varchar(50) NULL,
+    BANKTRANSITNUMBER varchar(25) NULL,
+    ACCOUNTNUMBER varchar(25) NULL,
+    LASTSTATUSCHANGEDATE datetime NULL,
+    CURRENTLYENROLLED varchar(1) NULL,
+    DATEINITCONTRACT datetime NULL,
+    CONTRACTSTARTDATE datetime NULL,
+    CONTRACTENDDATE datetime NULL,
+    FISCALYEARSTART datetime NULL,
+    FISCALYEAREND datetime NULL,
+    PENDINGDISQUALDATE datetime NULL,
+    REINSTATEDATE datetime NULL,
+    ANNUALWICFOODSALES int NULL,
+    ANNUALNONWICFOODSALES int NULL,
+    EMAILADDRESS varchar(100) NULL,
+    FAXNBR varchar(10) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    AREAID int NULL,
+    ANNUALSNAPFOODSALES int NULL,
+    CERTIFICATIONDATE datetime NULL,
+    AnnualAlcoholSales int NULL,
+    AnnualTobaccoSales int NULL,
+    AnnualOtherNonWicSales int NULL,
+    BankTelephone varchar(100) NULL,
+    BankEmailAddress varchar(100) NULL,
+    Above50PercentVendor varchar(1) NULL,
+    APLTYPE varchar(10) NULL,
+    PRIMARY KEY (VENDORID)
+);
+
+-- VENDORCIVILMONEYPENALTY: Mapping/CivilMoneyPenaltyMapping.vb
+CREATE TABLE VENDORCIVILMONEYPENALTY (
+    CIVILMONEYPENALTYID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    DAYSDQ int NULL,
+    PENALTYDATE datetime NULL,
+    PENALTYASSESSED decimal(18,2) NULL,
+    STAFFMEMBER varchar(20) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CIVILMONEYPENALTYID)
+);
+
+-- VENDORCLAIM: Mapping/VendorClaimMapping.vb
+CREATE TABLE VENDORCLAIM (
+    CLAIMID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    CLAIMDATE datetime NULL,
+    CLAIMASSESSED decimal(18,2) NULL,
+    STAFFMEMBER varchar(20) NULL,
+    CLAIMREASON varchar(10) NULL,
+    NOTE varchar(4000) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (CLAIMID)
+);
+
+-- VENDORCLAIMITEM: Mapping/VendorClaimItemMapping.vb
+CREATE TABLE VENDORCLAIMITEM (
+    VENDORCLAIMID int NOT NULL,
+    VIOLATIONID int NOT NULL,
+    CLAIMDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORCLAIMID, VIOLATIONID)
+);
+
+-- VENDORCOLLECTION: Mapping/VendorCollectionMapping.vb
+CREATE TABLE VENDORCOLLECTION (
+    COLLECTIONID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    MONITORINGDATE datetime NULL,
+    CHECKNUMBER int NULL,
+    CHECKDATE datetime NULL,
+    CHECKAMOUNT decimal(18,2) NULL,
+    CHECKRECEIVEDDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (COLLECTIONID)
+);
+
+-- VENDORCOMMUNICATION: Mapping/VendorCommunicationMapping.vb
+CREATE TABLE VENDORCOMMUNICATION (
+    COMMUNICATIONID int NOT NULL,
+    CORPORATEPARENTID varchar(20) NULL,
+    VENDORID varchar(20) NULL,
+    TEMPLATEID varchar(20) NULL,
+    DOCUMENTID varchar(20) NULL,
+    SENTDATE datetime NULL,
+    HOWSENT varchar(16) NULL,
+    EMAILADDRESS varchar(100) NULL,
+    FAX varchar(20) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PROCESSNAME varchar(20) NULL,
+    PRIMARY KEY (COMMUNICATIONID)
+);
+
+-- VENDORCONTRACTHISTORY: Mapping/VendorContractHistoryMapping.vb
+CREATE TABLE VENDORCONTRACTHISTORY (
+    VENDORCONTRACTHISTORYID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    STARTDATE datetime NULL,
+    ENDDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORCONTRACTHISTORYID)
+);
+
+-- VENDORDOCUMENTIMAGETYPE: Mapping/VendorDocumentImageTypeMapping.vb
+CREATE TABLE VENDORDOCUMENTIMAGETYPE (
+    DOCUMENTIMAGETYPECD int NOT NULL,
+    DESCRIPTION varchar(100) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DOCUMENTIMAGETYPECD)
+);
+
+-- VendorFine: Mapping/VendorFineMapping.vb
+CREATE TABLE VendorFine (
+    FINEID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    FINEDATE datetime NULL,
+    FINEASSESSED decimal(18,2) NULL,
+    STAFFMEMBER varchar(20) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FINEID)
+);
+
+-- VENDORFINEVIOLATIONS: Mapping/FineViolationsMapping.vb
+CREATE TABLE VENDORFINEVIOLATIONS (
+    FINEVIOLATIONID int NOT NULL,
+    FINEID int NULL,
+    VIOLATIONID int NULL,
+    OCCURRENCE int NULL,
+    SUBSEQUENTPERIOD int NULL,
+    FINEAMOUNT decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FINEVIOLATIONID)
+);
+
+-- VENDORIMAGE: Mapping/VendorImageMapping.vb
+CREATE TABLE VENDORIMAGE (
+    VendorId varchar(6) NOT NULL,
+    ADDEDDTTM datetime NOT NULL,
+    DOCUMENTIMAGETYPECD varchar(10) NULL,
+    COMMENTS varchar(4000) NULL,
+    CONTENTS image NULL,
+    SHA512HASH image NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    DOCFILEEXTENSION varchar(20) NULL,
+    OCCURENCEID int NULL,
+    PRIMARY KEY (VendorId, ADDEDDTTM)
+);
+
+-- VENDORLAASSOCIATION: Mapping/VendorAgencyMapping.vb
+CREATE TABLE VENDORLAASSOCIATION (
+    VENDORID varchar(6) NOT NULL,
+    AGENCYID varchar(3) NOT NULL,
+    PRIMARYAGENCY varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORID, AGENCYID)
+);
+
+-- VENDORLETTERTYPE: Mapping/VendorLetterTypeMapping.vb
+CREATE TABLE VENDORLETTERTYPE (
+    LETTERTYPE varchar(3) NOT NULL,
+    LETTERNAME varchar(20) NULL,
+    LETTERDESCRIPTION varchar(60) NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (LETTERTYPE)
+);
+
+-- VENDORNOTE: Mapping/VendorNoteMapping.vb
+CREATE TABLE VENDORNOTE (
+    VENDORNOTEID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    USERID varchar(20) NULL,
+    DESCRIPTION varchar(50) NULL,
+    TEXT varchar(4000) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORNOTEID)
+);
+
+-- VENDORPRICE: Mapping/VendorPriceMapping.vb
+CREATE TABLE VENDORPRICE (
+    VENDORID varchar(6) NOT NULL,
+    PRICELISTDATE datetime NOT NULL,
+    DISTRIBUTIONITEMID int NOT NULL,
+    VENDORPRICE decimal(18,2) NULL,
+    INCLUDEINAVG varchar(1) NULL,
+    CURRENTPRICE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORID, PRICELISTDATE, DISTRIBUTIONITEMID)
+);
+
+-- VENDORPRICELIST: Mapping/VendorPriceListMapping.vb
+CREATE TABLE VENDORPRICELIST (
+    VENDORID varchar(6) NOT NULL,
+    PRICELISTDATE datetime NOT NULL,
+    USERID varchar(20) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORID, PRICELISTDATE)
+);
+
+-- VENDORRESCISSION: Mapping/RescissionMapping.vb
+CREATE TABLE VENDORRESCISSION (
+    RESCISSIONID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    RESCISSIONDATE datetime NULL,
+    RESCISSIONAMOUNT decimal(18,2) NULL,
+    STAFFMEMBER varchar(20) NULL,
+    NOTE varchar(4000) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (RESCISSIONID)
+);
+
+-- VENDORSNAP: Mapping/VendorEventSNAPMapping.vb
+CREATE TABLE VENDORSNAP (
+    VENDORSNAPID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    SNAPACTIONID varchar(10) NULL,
+    ACTIONDATE datetime NULL,
+    EFFECTIVEDATE datetime NULL,
+    EFFECTIVEENDDATE datetime NULL,
+    AMOUNTCOLLECTED float NULL,
+    NOTE varchar(4000) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    ISPERMANENTDISQUALIFICATION varchar(1) NULL,
+    PRIMARY KEY (VENDORSNAPID)
+);
+
+-- VENDORSSASSOCIATION: Mapping/VendorClinicAssociationMapping.vb
+CREATE TABLE VENDORSSASSOCIATION (
+    VENDORID varchar(6) NOT NULL,
+    AGENCYID varchar(3) NOT NULL,
+    SERVICESITEID varchar(3) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORID, AGENCYID, SERVICESITEID)
+);
+
+-- VENDORSTAMP: Mapping/VendorStampMapping.vb
+CREATE TABLE VENDORSTAMP (
+    STAMPNUMBER varchar(7) NOT NULL,
+    VENDORID varchar(6) NULL,
+    ISSUEDDATE datetime NULL,
+    BANKDATEACTIVATED datetime NULL,
+    DEACTBANKEFFECTIVEDATE datetime NULL,
+    REASONDEACTIVATED varchar(2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (STAMPNUMBER)
+);
+
+-- VENDORSTAMPHISTORY: Mapping/VendorStampHistoryMapping.vb
+CREATE TABLE VENDORSTAMPHISTORY (
+    VENDORSTAMPHISTORYID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    EVENTDATE datetime NULL,
+    STATUS varchar(1) NULL,
+    EVENTTYPE int NULL,
+    STAMPNUMBER varchar(7) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORSTAMPHISTORYID)
+);
+
+-- VIOLATION: Mapping/ViolationMapping.vb
+CREATE TABLE VIOLATION (
+    VIOLATIONID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    CATEGORY varchar(20) NULL,
+    VIOLATIONTYPEID varchar(3) NULL,
+    IDENTIFIEDDATE datetime NULL,
+    OCCURREDDATE datetime NULL,
+    MONITORINGAREA varchar(1) NULL,
+    VIOLATIONSOURCE varchar(4000) NULL,
+    SANCTIONPOINTS int NULL,
+    SERIALNO varchar(8) NULL,
+    APPLYUPTO datetime NULL,
+    USERID varchar(20) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VIOLATIONID)
+);
+
+-- VIOLATIONTYPE: Mapping/ViolationTypeMapping.vb
+CREATE TABLE VIOLATIONTYPE (
+    CATEGORY varchar(20) NOT NULL,
+    VIOLATIONTYPEID varchar(3) NOT NULL,
+    DESCRIPTION varchar(135) NULL,
+    SANCTIONPOINTS int NULL,
+    DAYSTOAPPLY int NULL,
+    USEFORMULA varchar(1) NULL,
+    DAYSDQ int NULL,
+    SORTVALUE int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    ACTIVE varchar(1) NULL,
+    PRIMARY KEY (CATEGORY, VIOLATIONTYPEID)
+);
+
+-- VOUCHERBATCH: Mapping/VoucherBatchMapping.vb
+CREATE TABLE VOUCHERBATCH (
+    VOUCHERBATCHID int NOT NULL,
+    STAMPNUMBER varchar(7) NULL,
+    VENDORID varchar(6) NULL,
+    STATUSCD varchar(1) NULL,
+    DATEOPENED datetime NULL,
+    DATEPOSTED datetime NULL,
+    NUMBERVOUCHERS int NULL,
+    TOTALPRESENTMENTAMT decimal(18,2) NULL,
+    TOTALPAIDAMT decimal(18,2) NULL,
+    CHECKAMT decimal(18,2) NULL,
+    CHECKDATE datetime NULL,
+    CHECKNUMBER varchar(8) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    DATECLOSED datetime NULL,
+    PRIMARY KEY (VOUCHERBATCHID)
+);
+
+-- VOUCHERRECONCILIATION: Mapping/VoucherReconciliationMapping.vb
+CREATE TABLE VOUCHERRECONCILIATION (
+    VOUCHERRECONCILIATIONID int NOT NULL,
+    VOUCHERBATCHID int NULL,
+    PROGRAMCODE varchar(1) NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    SERIALNO varchar(8) NULL,
+    PRESENTMENTAMT decimal(18,2) NULL,
+    RECONCILEDDATE datetime NULL,
+    REDEEMEDDATE datetime NULL,
+    PAIDAMT decimal(18,2) NULL,
+    HASREJECTREASONS varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    REJECTVOUCHER varchar(1) NULL,
+    PRIMARY KEY (VOUCHERRECONCILIATIONID)
+);
+
+-- VOUCHERRECONCILIATIONITEM: Mapping/VoucherReconciliationItemMapping.vb
+CREATE TABLE VOUCHERRECONCILIATIONITEM (
+    VOUCHERRECONCILIATIONID int NOT NULL,
+    DISTRIBUTIONITEMID int NOT NULL,
+    ITEMQUANTITYALLOWED int NULL,
+    AMTALLOWED decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VOUCHERRECONCILIATIONID, DISTRIBUTIONITEMID)
+);
+
+-- VOUCHERRECONCILIATIONREJECTION: Mapping/VoucherReconciliationRejectionMapping.vb
+CREATE TABLE VOUCHERRECONCILIATIONREJECTION (
+    VOUCHERRECONCILIATIONID int NOT NULL,
+    REJECTIONDATE datetime NOT NULL,
+    REJECTIONCODE varchar(2) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VOUCHERRECONCILIATIONID, REJECTIONDATE, REJECTIONCODE)
+);
+
+-- VQSMAP: Mapping/VQSMapMapping.vb
+CREATE TABLE VQSMAP (
+    SURVEYID int NOT NULL,
+    RESPONSETAG varchar(255) NOT NULL,
+    TABLENAME varchar(30) NULL,
+    COLUMNNAME varchar(50) NULL,
+    DISPLAYSEQUENCE int NULL,
+    PRIMARY KEY (SURVEYID, RESPONSETAG)
+);
+
+-- VQSRESPONSE: Mapping/VQSResponseMapping.vb
+CREATE TABLE VQSRESPONSE (
+    VQSRESPONSEID int NOT NULL,
+    SURVEYID int NULL,
+    VENDORID varchar(6) NULL,
+    RESPONSETAG varchar(255) NULL,
+    RESPONSEVALUE varchar(255) NULL,
+    DISPLAYTEXT varchar(100) NULL,
+    VENDORNAME varchar(100) NULL,
+    PRIMARY KEY (VQSRESPONSEID)
+);
+
+-- V_ACTIONDATES (a view in the product; a table here): Mapping/ActionDateListMapping.vb
+CREATE TABLE V_ACTIONDATES (
+    EVENTFOLLOWUPID int NOT NULL,
+    DAYS int NULL,
+    PRIMARY KEY (EVENTFOLLOWUPID)
+);
+
+-- V_AUTHORIZED_VENDORS (a view in the product; a table here): Mapping/AuthorizedVendorListItemMapping.vb
+CREATE TABLE V_AUTHORIZED_VENDORS (
+    VendorId varchar(6) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    VendorName varchar(50) NULL,
+    PhysicalAddress1 varchar(50) NULL,
+    PhysicalAddress2 varchar(50) NULL,
+    PhysicalCity varchar(30) NULL,
+    PhysicalZipCode varchar(9) NULL,
+    EnrollmentDate datetime NULL,
+    WICCONTACTTITLE varchar(20) NULL,
+    WICCONTACTSALUTATION varchar(20) NULL,
+    WICCONTACTLASTNAME varchar(25) NULL,
+    WICCONTACTFIRSTNAME varchar(20) NULL,
+    TELEPHONE varchar(10) NULL
+);
+
+-- V_AveActualPriceComparison (a view in the product; a table here): Mapping/AveActualPriceComparisonMapping.vb
+CREATE TABLE V_AveActualPriceComparison (
+    PeerGroup varchar(50) NULL,
+    FOODINSTRUMENTTYPE varchar(5) NULL,
+    ItemQUANTITY int NULL,
+    FoodItem varchar(60) NULL,
+    VendorID varchar(6) NULL,
+    TradeName varchar(50) NULL,
+    TotalRedeemed int NULL,
+    RedeemedOvrAverage int NULL,
+    AVGPrice int NULL
+);
+
+-- V_AVGMAXPRICE (a view in the product; a table here): Mapping/FoodItemPriceMapping.vb
+CREATE TABLE V_AVGMAXPRICE (
+    PEERGROUP int NOT NULL,
+    FOODINSTRUMENTTYPE varchar(5) NULL,
+    MAXPRICE decimal(18,2) NULL,
+    AVERAGEPRICE decimal(18,2) NULL,
+    PRIMARY KEY (PEERGROUP)
+);
+
+-- V_CORPORATEPARENT (a view in the product; a table here): Mapping/V_CorporateParentMapping.vb
+CREATE TABLE V_CORPORATEPARENT (
+    CORPORATEPARENTID int NULL,
+    NAME varchar(255) NULL,
+    MAILINGADDRESS1 varchar(255) NULL,
+    MAILINGADDRESS2 varchar(255) NULL,
+    MAILINGCITY varchar(255) NULL,
+    MAILINGSTATECD varchar(255) NULL,
+    MAILINGZIPCODE varchar(255) NULL,
+    TELEPHONE varchar(255) NULL,
+    FEDERALTAXNUMBER varchar(255) NULL,
+    AUTHORIZEDAGENTTITLE varchar(255) NULL,
+    AUTHORIZEDAGENTSALUTATION varchar(255) NULL,
+    AUTHORIZEDAGENTLASTNAME varchar(255) NULL,
+    AUTHORIZEDAGENTFIRSTNAME varchar(255) NULL,
+    USECORPPARENTBANKACCOUNT varchar(255) NULL,
+    BANKNAME varchar(255) NULL,
+    BANKTRANSITNUMBER varchar(255) NULL,
+    BANKACCOUNTNUMBER varchar(255) NULL,
+    BANKSTMTMAILINGADDRESS1 varchar(255) NULL,
+    BANKSTMTMAILINGADDRESS2 varchar(255) NULL,
+    BANKSTMTMAILINGCITY varchar(255) NULL,
+    BANKSTMTMAILINGSTATECD varchar(255) NULL,
+    BANKSTMTMAILINGZIPCODE varchar(255) NULL,
+    UPDATERECORD varchar(255) NULL,
+    CREATEUSERID varchar(255) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(255) NULL,
+    MODIFYDTTM datetime NULL,
+    EMAILADDRESS varchar(255) NULL,
+    FAXNBR varchar(255) NULL,
+    HEADQUARTERID varchar(255) NULL
+);
+
+-- V_CORPORATE_STORES (a view in the product; a table here): Mapping/CorporateStoreMapping.vb
+CREATE TABLE V_CORPORATE_STORES (
+    VendorId varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    CorporateParentId int NULL,
+    CorporareParentName varchar(50) NULL,
+    MonthOfRedemption varchar(6) NULL,
+    NumFIRedeemed int NULL,
+    AmountOfFIRedeemed decimal(18,2) NULL
+);
+
+-- V_EOD_BANKING_NEW_FI_ISSUANCE (a view in the product; a table here): Mapping/NewFIIssuanceMapping.vb
+CREATE TABLE V_EOD_BANKING_NEW_FI_ISSUANCE (
+    FoodInstrumentSetId int NULL,
+    SerialNo varchar(8) NULL,
+    FirstUseDate datetime NULL,
+    LastUseDate datetime NULL,
+    PrintedFDTU datetime NULL,
+    ProgramCode varchar(1) NULL,
+    PharmacyAllowed varchar(1) NULL,
+    ComplianceBuy varchar(1) NULL,
+    FoodInstrumentType varchar(10) NULL
+);
+
+-- V_EOD_BANKING_NEW_FI_ISSUANCE_VELVIREX_FORMAT (a view in the product; a table here): Mapping/NewFIIssuanceMappingVelvirexFormat.vb
+CREATE TABLE V_EOD_BANKING_NEW_FI_ISSUANCE_VELVIREX_FORMAT (
+    FoodInstrumentSetId int NULL,
+    SerialNo varchar(8) NULL,
+    FirstUseDate datetime NULL,
+    LastUseDate datetime NULL,
+    PrintedFDTU datetime NULL,
+    ProgramCode varchar(1) NULL,
+    PharmacyAllowed varchar(1) NULL,
+    ComplianceBuy varchar(1) NULL,
+    FoodInstrumentType varchar(10) NULL,
+    AgencyId varchar(5) NULL,
+    StateWicId varchar(8) NULL
+);
+
+-- V_EOD_BANKING_VENDOR_FILE_INFO (a view in the product; a table here): Mapping/BankingVendorFileItemMapping.vb
+CREATE TABLE V_EOD_BANKING_VENDOR_FILE_INFO (
+    VendorId varchar(6) NOT NULL,
+    PeerGroup int NULL,
+    PharmacyInd varchar(1) NULL,
+    BankTransitNumber varchar(25) NULL,
+    AccountNumber varchar(25) NULL,
+    VendorTradeName varchar(50) NULL,
+    MailingAddress1 varchar(50) NULL,
+    MailingAddress2 varchar(50) NULL,
+    MailingCity varchar(30) NULL,
+    MailingStateCd varchar(2) NULL,
+    MailingZipCode varchar(9) NULL,
+    PRIMARY KEY (VendorId)
+);
+
+-- V_EOD_STAMP_ISSUANCE (a view in the product; a table here): Mapping/StampIssuanceFileListItemMapping.vb
+CREATE TABLE V_EOD_STAMP_ISSUANCE (
+    VendorID varchar(6) NULL,
+    StampIssuanceId int NULL,
+    EffectiveDate datetime NULL,
+    BankTermDate datetime NULL
+);
+
+-- V_EVENTFOLLOWUP_ACTIONDATE (a view in the product; a table here): Mapping/FAEventActionDateListItemMapping.vb
+CREATE TABLE V_EVENTFOLLOWUP_ACTIONDATE (
+    VENDORID varchar(6) NULL,
+    TRADENAME varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    EVENTFOLLOWUP varchar(135) NULL,
+    TYPE int NULL,
+    ACTIONDATE datetime NULL,
+    PHYSICALSTATECD varchar(2) NULL
+);
+
+-- V_FOODBASKETITEMS (a view in the product; a table here): Mapping/FoodBasketItemMapping.vb
+CREATE TABLE V_FOODBASKETITEMS (
+    DISTRIBUTIONITEMID int NULL,
+    DESCRIPTION varchar(60) NULL,
+    PEERGROUP int NOT NULL,
+    FOODBASKET varchar(1) NULL,
+    QUANTITY int NULL,
+    AVERAGEPRICE decimal(18,2) NULL,
+    OVERRIDEPRICE decimal(18,2) NULL,
+    MAXPRICE decimal(18,2) NULL,
+    LASTMODIFIEDUSER varchar(10) NULL,
+    LASTMODIFIEDDATE datetime NULL,
+    PriceSurveySortValue int NOT NULL,
+    PRIMARY KEY (PEERGROUP, PriceSurveySortValue)
+);
+
+-- V_GETALLVENDOR (a view in the product; a table here): Mapping/AllVendorMapping.vb
+CREATE TABLE V_GETALLVENDOR (
+    VENDORID varchar(6) NOT NULL,
+    TRADENAME varchar(50) NULL,
+    PRIMARY KEY (VENDORID)
+);
+
+-- V_HIGH_RISK_VENDORS (a view in the product; a table here): Mapping/HighRiskReportListItemMapping.Vb
+CREATE TABLE V_HIGH_RISK_VENDORS (
+    VENDORID varchar(6) NULL,
+    TradeName varchar(50) NULL,
+    PeerGroupCode int NULL,
+    PeerGroup varchar(50) NULL,
+    HighRiskYearMonth varchar(6) NULL,
+    HighRiskMonth varchar(2) NULL,
+    HighRiskYear varchar(4) NULL,
+    LoVar varchar(1) NULL,
+    HighAvg varchar(1) NULL,
+    HighCost varchar(1) NULL,
+    Over10Percent varchar(1) NULL,
+    FiveDollarOfMax varchar(1) NULL,
+    WithIn85Percent varchar(1) NULL,
+    PercentIncrease varchar(1) NULL,
+    VolScore int NULL,
+    RiskScore int NULL,
+    Rank int NULL,
+    Complaints int NULL,
+    OutSideArea varchar(1) NULL
+);
+
+-- V_InvAuditsList (a view in the product; a table here): Mapping/InvAuditsListMapping.vb
+CREATE TABLE V_InvAuditsList (
+    VENDORID varchar(6) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    TRADENAME varchar(50) NULL,
+    InvAudit1ID int NULL,
+    AuditDate1 varchar(10) NULL,
+    InvAudit2ID int NULL,
+    AuditDate2 varchar(10) NULL,
+    CompletedDate datetime NULL
+);
+
+-- V_NO_MONITORINGVISIT (a view in the product; a table here): Mapping/VendorOnsiteVisitListItemMapping.vb
+CREATE TABLE V_NO_MONITORINGVISIT (
+    VendorId varchar(6) NULL,
+    TradeName varchar(50) NULL,
+    DATELASTONSITEVISIT datetime NULL,
+    LASTVISITDATE datetime NULL,
+    DATEINITCONTRACT datetime NULL,
+    ReasonCode varchar(3) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    PHYSICALSTATECD varchar(2) NULL
+);
+
+-- V_OUTSTANDING_VENDOR_APPLICATIONS (a view in the product; a table here): Mapping/OutstandingApplicationListItemMapping.vb
+CREATE TABLE V_OUTSTANDING_VENDOR_APPLICATIONS (
+    VENDORID varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    Municipality varchar(4) NULL,
+    CountyCd varchar(3) NULL,
+    Telephone varchar(10) NULL,
+    CurrentStatus varchar(1) NULL,
+    ApplicationSentDate datetime NULL,
+    ApplicationReceivedDate datetime NULL,
+    WicContactFirstName varchar(20) NULL,
+    WicContactLastName varchar(25) NULL,
+    WicContactSalutation varchar(20) NULL,
+    WicContactTitle varchar(20) NULL,
+    Description varchar(135) NULL
+);
+
+-- V_PEERGROUP_FOODPRICES (a view in the product; a table here): Mapping/VendorFoodPriceListItemWithPeerGroupMapping.vb
+CREATE TABLE V_PEERGROUP_FOODPRICES (
+    DESCRIPTION varchar(60) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    Active varchar(1) NULL
+);
+
+-- V_REDEMPTION_HISTORY (a view in the product; a table here): Mapping/RedemptionHistoryListItemMapping.vb
+CREATE TABLE V_REDEMPTION_HISTORY (
+    VendorId varchar(6) NULL,
+    CorporateParentId int NULL,
+    MonthOfRedemption varchar(6) NULL,
+    NumFIRedeemed int NULL,
+    AmountOfFIRedeemed decimal(18,2) NULL
+);
+
+-- V_ROUTINE_MONITORING_SCHEDULE (a view in the product; a table here): Mapping/RoutineMonitoringReportListItemMapping.vb
+CREATE TABLE V_ROUTINE_MONITORING_SCHEDULE (
+    VendorId varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    Staff varchar(10) NULL,
+    IsPrimaryAgency varchar(1) NULL,
+    AgencyName varchar(50) NULL,
+    CURRENTSTATUS varchar(1) NULL
+);
+
+-- V_STATE_REGISTRATION_LISTING (a view in the product; a table here): Mapping/StateRegistrationListItemMapping.vb
+CREATE TABLE V_STATE_REGISTRATION_LISTING (
+    VendorId varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    PhysicalAddress1 varchar(50) NULL,
+    PhysicalAddress2 varchar(50) NULL,
+    PhysicalCity varchar(30) NULL,
+    PhysicalZipCode varchar(9) NULL,
+    AgencyId varchar(3) NULL,
+    IsPrimaryAgency varchar(1) NULL,
+    CurrentStatus varchar(1) NULL,
+    PeerGroup varchar(50) NULL,
+    EnrollmentDate datetime NULL,
+    TerminationDate datetime NULL,
+    ReasonCode varchar(3) NULL,
+    ReasonDescription varchar(50) NULL
+);
+
+-- V_TERMINATED_VENDORS (a view in the product; a table here): Mapping/TerminatedVendorMapping.vb
+CREATE TABLE V_TERMINATED_VENDORS (
+    VENDORID varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    TerminationDate datetime NULL,
+    AgencyName varchar(50) NULL
+);
+
+-- V_TIP_REPORT (a view in the product; a table here): Mapping/TipReportListItemMapping.vb
+CREATE TABLE V_TIP_REPORT (
+    VENDORID varchar(6) NULL,
+    TRADENAME varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    STORETYPEID int NULL,
+    MONITORINGVISITPERFORMED varchar(1) NULL,
+    avgwicredemption decimal(18,2) NULL,
+    contractstartdate datetime NULL,
+    traffick varchar(1) NULL,
+    auditperformed varchar(1) NULL,
+    trainingperformed varchar(1) NULL,
+    sanctionissued varchar(1) NULL,
+    CONTRACTNOTRENEWED varchar(1) NULL,
+    DISQUALIFICATIONREASON varchar(1) NULL,
+    REFERREDTOFSP varchar(1) NULL,
+    complianceperformed varchar(1) NULL,
+    highrisk varchar(1) NULL,
+    overcharged varchar(1) NULL,
+    fsauthorizationnumber varchar(6) NULL,
+    authorizationdate datetime NULL,
+    SUBSTITUTEDFOOD varchar(1) NULL,
+    SUBSTITUTEDNONFOOD varchar(1) NULL,
+    OTHERVIOLATIONS varchar(1) NULL,
+    DATEINITCONTRACT datetime NULL,
+    PHYSICALSTATECD varchar(2) NULL
+);
+
+-- V_TRAINING_HISTORY (a view in the product; a table here): Mapping/TrainingHistoryReportListItemMapping.vb
+CREATE TABLE V_TRAINING_HISTORY (
+    VENDORID varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    FiscalYear varchar(4) NULL,
+    DateAttended datetime NULL,
+    Description varchar(70) NULL
+);
+
+-- V_TRAINING_ROSTER (a view in the product; a table here): Mapping/AnnualTrainingRosterItemMapping.vb
+CREATE TABLE V_TRAINING_ROSTER (
+    VENDORID varchar(6) NULL,
+    AgencyId varchar(3) NULL,
+    VendorName varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    AgencyName varchar(50) NULL,
+    StateCode varchar(2) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL
+);
+
+-- V_TRAINING_ROSTER_FOR_SS (a view in the product; a table here): Mapping/AnnualTrainingRosterItemMapping.vb
+CREATE TABLE V_TRAINING_ROSTER_FOR_SS (
+    VENDORID varchar(6) NULL,
+    AgencyId varchar(3) NULL,
+    VendorName varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    AgencyName varchar(50) NULL,
+    StateCode varchar(2) NULL,
+    ServiceSiteId varchar(3) NULL,
+    ServiceSiteName varchar(50) NULL
+);
+
+-- V_UNVOIDED_FOOD_INSTRUMENTS (a view in the product; a table here): Mapping/UnVoidedFoodInstrumentListItemMapping.vb
+CREATE TABLE V_UNVOIDED_FOOD_INSTRUMENTS (
+    STATEWICID varchar(8) NULL,
+    VOIDREASON varchar(1) NULL,
+    VOIDEDDATE datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL
+);
+
+-- V_VENDORLIST (a view in the product; a table here): Mapping/VendorListItemMapping.vb
+CREATE TABLE V_VENDORLIST (
+    VENDORID varchar(6) NULL,
+    CORPORATEPARENTID int NULL,
+    PEERGROUP int NULL,
+    TRADENAME varchar(50) NULL,
+    PHYSICALADDRESS varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    CITY varchar(30) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    COUNTYCD varchar(3) NULL,
+    MUNICIPALITY varchar(4) NULL,
+    FSAUTHORIZATIONNUMBER varchar(15) NULL,
+    CURRENTSTATUS varchar(1) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    NAME varchar(30) NULL,
+    STATUS varchar(135) NULL,
+    STORETYPEID int NULL,
+    EMAILADDRESS varchar(100) NULL,
+    FAXNBR varchar(10) NULL,
+    PEERGROUPDESCRIPTION varchar(50) NULL,
+    CORPORATEPARENTNAME varchar(50) NULL,
+    PHYSICALSTATECD varchar(2) NULL,
+    MAILINGADDRESS varchar(50) NULL,
+    MAILINGCITY varchar(30) NULL,
+    MAILINGSTATECD varchar(2) NULL,
+    MAILINGZIPCODE varchar(9) NULL
+);
+
+-- V_VENDORLISTING (a view in the product; a table here): Mapping/VendorListingMapping.vb
+CREATE TABLE V_VENDORLISTING (
+    VENDORID varchar(6) NULL,
+    PEERGROUP int NULL,
+    TRADENAME varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALSTATECD varchar(2) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    CURRENTSTATUS varchar(1) NULL,
+    REINSTATEDATE datetime NULL,
+    TERMINATIONDATE datetime NULL
+);
+
+-- V_VendorParticipantRatio (a view in the product; a table here): Mapping/VendorParticipantRatioMapping.vb
+CREATE TABLE V_VendorParticipantRatio (
+    ZIP varchar(9) NULL,
+    Vendor varchar(50) NULL,
+    ParticipantCount int NULL,
+    VendorID varchar(6) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    MONTHOFREDEMPTION varchar(6) NULL,
+    CountyCd varchar(3) NULL
+);
+
+-- V_VENDORPROFILE (a view in the product; a table here): Mapping/VendorProfileListItemMapping.vb
+CREATE TABLE V_VENDORPROFILE (
+    ACCOUNTNUMBER varchar(25) NULL,
+    ANNUALFOODSALES decimal(18,2) NULL,
+    ANNUALGROSSSALES decimal(18,2) NULL,
+    ANNUALNONFOODSALES decimal(18,2) NULL,
+    AUTHORIZEDAGENTFIRSTNAME varchar(20) NULL,
+    AUTHORIZEDAGENTLASTNAME varchar(25) NULL,
+    BANKNAME varchar(50) NULL,
+    BANKTRANSITNUMBER varchar(25) NULL,
+    CASHIERS int NULL,
+    CENSUSTRACT decimal(18,2) NULL,
+    CHECKOUTREGISTERS int NULL,
+    CONTRACTSTARTDATE datetime NULL,
+    COUNTY varchar(30) NULL,
+    DATEINITCONTRACT datetime NULL,
+    DIRECTIONS varchar(4000) NULL,
+    ELECTRONICSCANNERS varchar(1) NULL,
+    FEDERALTAXNUMBER varchar(10) NULL,
+    MAILINGADDRESS1 varchar(50) NULL,
+    MAILINGADDRESS2 varchar(50) NULL,
+    MAILINGCITY varchar(30) NULL,
+    MAILINGSTATECD varchar(2) NULL,
+    MAILINGZIPCODE varchar(9) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALSTATECD varchar(2) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    EMAILADDRESS varchar(100) NULL,
+    FAXNBR varchar(10) NULL,
+    SQUAREFOOTAGE decimal(18,2) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    STATESALESTAXNUMBER varchar(15) NULL,
+    TELEPHONE varchar(10) NULL,
+    TRADENAME varchar(50) NULL,
+    VENDORID varchar(6) NULL,
+    WICCONTACTFIRSTNAME varchar(20) NULL,
+    WICCONTACTLASTNAME varchar(25) NULL,
+    FRIDAYCLOSE varchar(4) NULL,
+    FRIDAYOPEN varchar(4) NULL,
+    CREATEDTTM datetime NULL,
+    CREATEUSERID varchar(10) NULL,
+    MONDAYCLOSE varchar(4) NULL,
+    MONDAYOPEN varchar(4) NULL,
+    SATURDAYCLOSE varchar(4) NULL,
+    SATURDAYOPEN varchar(4) NULL,
+    SUNDAYCLOSE varchar(4) NULL,
+    SUNDAYOPEN varchar(4) NULL,
+    THURSDAYCLOSE varchar(4) NULL,
+    THURSDAYOPEN varchar(4) NULL,
+    TUESDAYCLOSE varchar(4) NULL,
+    TUESDAYOPEN varchar(4) NULL,
+    UPDATERECORD varchar(1) NULL,
+    WEDNESDAYCLOSE varchar(4) NULL,
+    WEDNESDAYOPEN varchar(4) NULL,
+    VENDORSTATUS varchar(135) NULL,
+    PEERGROUPDESCRIPTION varchar(50) NULL,
+    STORETYPE varchar(135) NULL,
+    OWNERTYPE varchar(135) NULL,
+    KOSHERVALUE varchar(135) NULL,
+    GROCERYSUPPLIER varchar(50) NULL,
+    NAME varchar(100) NULL,
+    EVENTSANCTIONS int NULL,
+    FOLLOWUPSANCTIONS int NULL,
+    MILKWHOLESALER varchar(50) NULL,
+    PHARMACYWHOLESALER varchar(50) NULL,
+    FORMULAWHOLESALER varchar(50) NULL,
+    SHAREDCLINICS varchar(2000) NULL,
+    OTHERWICPROGRAMS varchar(2000) NULL
+);
+
+-- V_VENDORPROFILE_REDEMPTION_HISTORY (a view in the product; a table here): Mapping/VendorProfileRedemptionListItemMapping.vb
+CREATE TABLE V_VENDORPROFILE_REDEMPTION_HISTORY (
+    VENDORID varchar(6) NULL,
+    MONTHOFREDEMPTION varchar(6) NULL,
+    CREATEDTTM datetime NULL,
+    TOTALAMTREEDEMED decimal(18,2) NULL
+);
+
+-- V_VENDORS_BY_COUNTY (a view in the product; a table here): Mapping/VendorByCountyListItemMapping.vb
+CREATE TABLE V_VENDORS_BY_COUNTY (
+    VendorId varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    PhysicalAddress1 varchar(50) NULL,
+    PhysicalAddress2 varchar(50) NULL,
+    PhysicalCity varchar(30) NULL,
+    PhysicalZipCode varchar(9) NULL,
+    MunicipalityId varchar(4) NULL,
+    MunicipalityName varchar(30) NULL,
+    PeerGroup varchar(50) NULL,
+    CountyCd varchar(3) NULL,
+    CountyName varchar(30) NULL,
+    AmountOfFIRedeemed decimal(18,2) NULL,
+    MonthOfRedemption varchar(6) NULL
+);
+
+-- V_VENDOR_BILLING_STMT_REPORTITEMS (a view in the product; a table here): Mapping/VendorBillingStmtListItemMapping.vb
+CREATE TABLE V_VENDOR_BILLING_STMT_REPORTITEMS (
+    VENDORID varchar(6) NULL,
+    TRADENAME varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALSTATECD varchar(2) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    TELEPHONE varchar(10) NULL,
+    SERIALNO varchar(8) NULL,
+    VOUCHERBATCHID int NULL,
+    NUMBERVOUCHERS int NULL,
+    REJECTVOUCHER varchar(1) NULL,
+    PRESENTMENTAMT decimal(18,2) NULL,
+    PAIDAMT decimal(18,2) NULL,
+    DATEOPENED datetime NULL,
+    REJECTIONCODE varchar(2) NULL,
+    TOTALPRESENTMENTAMT decimal(18,2) NULL,
+    TOTALPAIDAMT decimal(18,2) NULL,
+    REJECTIONREASON varchar(135) NULL
+);
+
+-- V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (a view in the product; a table here): Mapping/CivilMoneyPenaltyListItemMapping.vb
+CREATE TABLE V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (
+    VENDORID varchar(6) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    TRADENAME varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALSTATECD varchar(2) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    PENALTYDATE datetime NULL,
+    STAFFMEMBER varchar(20) NULL,
+    DAYSDQ int NULL,
+    PENALTYASSESSED decimal(18,2) NULL,
+    PAIDAMOUNT decimal(18,2) NULL,
+    RECEIVEDDATE datetime NULL,
+    UNPAIDAMOUNT decimal(18,2) NULL
+);
+
+-- V_VENDOR_COMPLAINT (a view in the product; a table here): Mapping/VendorComplaintReportListItemMapping.vb
+CREATE TABLE V_VENDOR_COMPLAINT (
+    VendorId varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    WicContactTitle varchar(20) NULL,
+    WicContactFirstName varchar(20) NULL,
+    WicContactLastName varchar(25) NULL,
+    WicContactSalutation varchar(20) NULL,
+    StaffName varchar(10) NULL,
+    ComplaintId int NULL,
+    ComplaintTypeId int NULL,
+    ComplaintTypeDescription varchar(60) NULL,
+    ReceivedDate datetime NULL,
+    ResolvedDate datetime NULL,
+    ComplaintResolved varchar(1) NULL,
+    FollowupAction varchar(135) NULL,
+    FollowupDate datetime NULL
+);
+
+-- V_VENDOR_FOODPRICES (a view in the product; a table here): Mapping/VendorFoodPriceListItemMapping.vb, Mapping/VendorPriceListItemMapping.vb
+CREATE TABLE V_VENDOR_FOODPRICES (
+    VENDORID varchar(255) NOT NULL,
+    DESCRIPTION varchar(255) NULL,
+    BaseFoodCategoryId varchar(255) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    VENDORQTYPRICE decimal(18,2) NULL,
+    VENDORPRICE decimal(18,2) NULL,
+    CURRENTPRICE varchar(255) NULL,
+    AVERAGEQTYPRICE decimal(18,2) NULL,
+    AVERAGEPRICE decimal(18,2) NULL,
+    MAXPRICE decimal(18,2) NULL,
+    FOODBASKET varchar(1) NULL,
+    FOODBASKETQTY int NULL,
+    INCLUDEINAVG varchar(1) NULL,
+    Active varchar(1) NULL,
+    LastUpdatedDate datetime NULL,
+    PRICELISTDATE datetime NULL,
+    USERID varchar(20) NULL,
+    PRIMARY KEY (VENDORID)
+);
+
+-- V_VENDOR_MONITORING_REPORTITEMS (a view in the product; a table here): Mapping/VendorMonitoringReportListItemMapping.vb
+CREATE TABLE V_VENDOR_MONITORING_REPORTITEMS (
+    StaffName varchar(10) NULL,
+    VendorId varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    VisitType varchar(135) NULL,
+    VisitDate datetime NULL,
+    VisitReason varchar(135) NULL,
+    ViolationDescription varchar(135) NULL,
+    SanctionPoints int NULL,
+    MonitoringVisitId int NULL
+);
+
+-- V_VENDOR_MONITORING_SUBREPORTITEMS (a view in the product; a table here): Mapping/VendorViolationPointsListItemMapping.vb
+CREATE TABLE V_VENDOR_MONITORING_SUBREPORTITEMS (
+    VendorId varchar(6) NULL,
+    SanctionPoints int NULL,
+    ViolationTypeDescription varchar(135) NULL
+);
+
+-- V_VENDOR_NO_REDEMPTIONS (a view in the product; a table here): Mapping/VendorNoRedemptionListItemMapping.vb
+CREATE TABLE V_VENDOR_NO_REDEMPTIONS (
+    VENDORID varchar(6) NULL,
+    TRADENAME varchar(50) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALSTATECD varchar(2) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    CONTRACTSTARTDATE datetime NULL,
+    PAIDDATE datetime NULL,
+    CURRENTSTATUS varchar(1) NULL
+);
+
+-- V_VENDOR_OWNERS (a view in the product; a table here): Mapping/VendorOwnerListItemMapping.vb
+CREATE TABLE V_VENDOR_OWNERS (
+    VENDORID varchar(6) NULL,
+    OWNERNAME1 varchar(50) NULL,
+    OWNERNAME2 varchar(25) NULL,
+    CREATEDTTM datetime NULL
+);
+
+-- V_VENDOR_PENDING_PRICELISTITEMS (a view in the product; a table here): Mapping/VendorPendingPriceListItemsMapping.vb
+CREATE TABLE V_VENDOR_PENDING_PRICELISTITEMS (
+    VendorId varchar(6) NULL,
+    TradeName varchar(50) NULL,
+    PhysicalAddress1 varchar(50) NULL,
+    PhysicalAddress2 varchar(50) NULL,
+    PhysicalCity varchar(30) NULL,
+    PhysicalZipCode varchar(9) NULL,
+    TelePhone varchar(10) NULL,
+    PricelistDate datetime NULL
+);
+
+-- V_VENDOR_RANKING_BY_CHECKS_REDEEMED (a view in the product; a table here): Mapping/VendorRankingListItemMapping.vb
+CREATE TABLE V_VENDOR_RANKING_BY_CHECKS_REDEEMED (
+    PEERGROUP int NULL,
+    DESCRIPTION varchar(50) NULL,
+    TRADENAME varchar(50) NULL,
+    VENDORID varchar(6) NULL,
+    PHYSICALADDRESS1 varchar(50) NULL,
+    PHYSICALADDRESS2 varchar(50) NULL,
+    PHYSICALCITY varchar(30) NULL,
+    PHYSICALSTATECD varchar(2) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    AGENCYID varchar(3) NULL,
+    MONTHOFREDEMPTION varchar(6) NULL,
+    NUMFIREDEEMED int NULL,
+    AMOUNTOFFIREDEEMED decimal(18,2) NULL
+);
+
+-- V_VENDOR_TRAINING_LISTITEMS (a view in the product; a table here): Mapping/VendorTrainingListItemMapping.vb
+CREATE TABLE V_VENDOR_TRAINING_LISTITEMS (
+    VendorId varchar(6) NULL,
+    TradeName varchar(50) NULL,
+    PhysicalAddress1 varchar(50) NULL,
+    PhysicalAddress2 varchar(50) NULL,
+    StoreType int NULL,
+    PeerGroup int NULL,
+    Status varchar(1) NULL,
+    County varchar(3) NULL,
+    City varchar(30) NULL,
+    ZipCode varchar(9) NULL,
+    AgencyId varchar(3) NULL,
+    StateCode varchar(2) NULL
+);
+
+-- V_VENDOR_TRAINING_SCHEDULED_ITEMS (a view in the product; a table here): Mapping/TrainingScheduledListItemMapping.vb
+CREATE TABLE V_VENDOR_TRAINING_SCHEDULED_ITEMS (
+    TrainingId int NULL,
+    VendorId varchar(6) NULL,
+    TrainingType varchar(1) NULL,
+    DateScheduled datetime NULL,
+    TradeName varchar(50) NULL,
+    Status varchar(1) NULL,
+    PhysicalAddress1 varchar(50) NULL
+);
+
+-- V_VENDOR_VIOLATIONS_REPORTITEMS (a view in the product; a table here): Mapping/VendorViolationReportItemMapping.vb
+CREATE TABLE V_VENDOR_VIOLATIONS_REPORTITEMS (
+    VENDORID varchar(6) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    TRADENAME varchar(50) NULL,
+    CLASSIFICATION varchar(1) NULL,
+    VIOLATIONTYPEID varchar(3) NULL,
+    OCCURREDDATE datetime NULL,
+    EVENTDESC varchar(135) NULL,
+    FINEASSESSED decimal(18,2) NULL,
+    SANCTIONPOINTS int NULL
+);
+
+-- V_VENDOR_WITHOUT_MONITORING_REPORTITEMS (a view in the product; a table here): Mapping/VendorWithoutMonitoringReportListItemMapping.vb
+CREATE TABLE V_VENDOR_WITHOUT_MONITORING_REPORTITEMS (
+    StaffName varchar(10) NULL,
+    VendorId varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    VisitType varchar(135) NULL,
+    LastVisitDate datetime NULL,
+    VisitReason varchar(135) NULL,
+    ViolationDescription varchar(135) NULL,
+    SanctionPoints int NULL,
+    MonitoringVisitId int NULL,
+    StartDate datetime NULL
+);
+
+-- V_VIOLATION_SUMMARY (a view in the product; a table here): Mapping/ViolationSummaryListItemMapping.vb
+CREATE TABLE V_VIOLATION_SUMMARY (
+    VendorId varchar(6) NULL,
+    VendorName varchar(50) NULL,
+    AgencyId varchar(3) NULL,
+    AgencyName varchar(50) NULL,
+    SanctionPoints int NULL,
+    ViolationDescription varchar(135) NULL,
+    OccurredDate datetime NULL,
+    ApplyUpTo datetime NULL
+);
+
+-- V_VOUCHER_BATCH_VIEW (a view in the product; a table here): Mapping/VoucherBatchViewItemMapping.vb
+CREATE TABLE V_VOUCHER_BATCH_VIEW (
+    VOUCHERBATCHID int NULL,
+    VENDORID varchar(6) NULL,
+    TRADENAME varchar(50) NULL,
+    DESCRIPTION varchar(135) NULL,
+    DATEOPENED datetime NULL,
+    DATEPOSTED datetime NULL,
+    DATECLOSED datetime NULL
+);
+
+-- V_VOUCHER_BATCH_VOUCHERS (a view in the product; a table here): Mapping/VoucherBatchVoucherMapping.vb
+CREATE TABLE V_VOUCHER_BATCH_VOUCHERS (
+    VOUCHERRECONCILIATIONID int NULL,
+    VOUCHERBATCHID int NULL,
+    SERIALNO varchar(8) NULL,
+    STATEWICID varchar(8) NULL,
+    Participant varchar(50) NULL,
+    PRESENTMENTAMT decimal(18,2) NULL,
+    PAIDAMT decimal(18,2) NULL
+);
+
+-- V_VOUCHER_DETAIL (a view in the product; a table here): Mapping/VoucherDetailItemMapping.vb
+CREATE TABLE V_VOUCHER_DETAIL (
+    VOUCHERBATCHID int NULL,
+    SERIALNO varchar(8) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    ITEMQUANTITY int NULL,
+    DESCRIPTION varchar(60) NULL,
+    MAXAMOUNT decimal(18,2) NULL,
+    ALLOWQUANTITY int NULL,
+    ALLOWAMOUNT decimal(18,2) NULL
+);
+
+-- V_VOUCHER_RECONCILIATION (a view in the product; a table here): Mapping/VoucherReconciliationViewItemMapping.vb
+CREATE TABLE V_VOUCHER_RECONCILIATION (
+    SERIALNO varchar(8) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    ITEMQUANTITYALLOWED int NULL,
+    AMTALLOWED int NULL
+);
+
+-- WHOLESALER: Mapping/WholesalerMapping.vb
+CREATE TABLE WHOLESALER (
+    WHOLESALERID int NOT NULL,
+    NAME varchar(50) NULL,
+    ADDRESS1 varchar(50) NULL,
+    ADDRESS2 varchar(50) NULL,
+    CITY varchar(30) NULL,
+    STATECD varchar(2) NULL,
+    ZIPCODE varchar(9) NULL,
+    TELEPHONE varchar(10) NULL,
+    CONTACTTITLE varchar(20) NULL,
+    CONTACTSALUTATION varchar(5) NULL,
+    CONTACTFIRSTNAME varchar(20) NULL,
+    CONTACTLASTNAME varchar(25) NULL,
+    LICENSENUMBER varchar(16) NULL,
+    UPDATERECORD varchar(1) NULL,
+    SystemDefined varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WHOLESALERID)
+);

@@ -1,0 +1,13 @@
+-- GetNextAppointmentId: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- Hands out the next key of APPOINTMENT (043 Calendar/Mapping/AppointmentMapping.vb): the next number of KeyCode
+-- 'APPOINTMENT' in SEQNUMBERS (the key table of GetNextValue; a new KeyCode starts at 1).
+-- The ValueGenerator calls it on insert, through the batch SqlBuilder writes:
+--     Exec dbo.GetNextAppointmentId '<machine id>', @AppointmentId output
+-- MachineId is taken and not stored (one key table serves every machine).
+-- Parameters: @MachineId varchar(100), @key int OUTPUT
+SET NOCOUNT ON;
+BEGIN TRAN;
+INSERT OR IGNORE INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('APPOINTMENT', 0);
+UPDATE SEQNUMBERS SET LASTNUMBERUSED = LASTNUMBERUSED + 1 WHERE KEYCODE = 'APPOINTMENT';
+SET @key = (SELECT LASTNUMBERUSED FROM SEQNUMBERS WHERE KEYCODE = 'APPOINTMENT');
+COMMIT TRAN;

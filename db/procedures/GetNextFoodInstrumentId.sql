@@ -1,0 +1,13 @@
+-- GetNextFoodInstrumentId: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- Hands out the next key of FOODINSTRUMENT (050 Mapping/FoodInstrumentMapping.vb): the next number of KeyCode
+-- 'FOODINSTRUMENT' in SEQNUMBERS (the key table of GetNextValue; a new KeyCode starts at 1).
+-- The ValueGenerator calls it on insert, through the batch SqlBuilder writes:
+--     Exec dbo.GetNextFoodInstrumentId '<machine id>', @FoodInstrumentId output
+-- MachineId is taken and not stored (one key table serves every machine).
+-- Parameters: @MachineId varchar(100), @key int OUTPUT
+SET NOCOUNT ON;
+BEGIN TRAN;
+INSERT OR IGNORE INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('FOODINSTRUMENT', 0);
+UPDATE SEQNUMBERS SET LASTNUMBERUSED = LASTNUMBERUSED + 1 WHERE KEYCODE = 'FOODINSTRUMENT';
+SET @key = (SELECT LASTNUMBERUSED FROM SEQNUMBERS WHERE KEYCODE = 'FOODINSTRUMENT');
+COMMIT TRAN;

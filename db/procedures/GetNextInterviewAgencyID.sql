@@ -1,0 +1,14 @@
+-- GetNextInterviewAgencyID: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- Hands out the next key of InterviewAgency (055 Mapping/InterviewAgencyMapping.vb, through
+-- WIC.Common.Utilities.CreateValueGenerator): the next number of KeyCode 'InterviewAgency' in SEQNUMBERS (the key
+-- table of GetNextValue; a new KeyCode starts at 1).
+-- The ValueGenerator calls it on insert, through the batch SqlBuilder writes:
+--     Exec dbo.GetNextInterviewAgencyID '<machine id>', @InterviewAgencyID output
+-- MachineId is taken and not stored (one key table serves every machine).
+-- Parameters: @MachineId varchar(100), @key int OUTPUT
+SET NOCOUNT ON;
+BEGIN TRAN;
+INSERT OR IGNORE INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('InterviewAgency', 0);
+UPDATE SEQNUMBERS SET LASTNUMBERUSED = LASTNUMBERUSED + 1 WHERE KEYCODE = 'InterviewAgency';
+SET @key = (SELECT LASTNUMBERUSED FROM SEQNUMBERS WHERE KEYCODE = 'InterviewAgency');
+COMMIT TRAN;

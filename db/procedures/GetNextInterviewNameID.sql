@@ -1,0 +1,14 @@
+-- GetNextInterviewNameID: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- Hands out the next key of InterviewName (046 InterviewName.vb, StringTableRowMapping through
+-- Utilities.CreateValueGenerator): the next number of KeyCode 'InterviewName' in SEQNUMBERS (the key table of
+-- GetNextValue; a new KeyCode starts at 1).
+-- The ValueGenerator calls it on insert, through the batch SqlBuilder writes:
+--     Exec dbo.GetNextInterviewNameID '<machine id>', @InterviewNameID output
+-- MachineId is taken and not stored (one key table serves every machine).
+-- Parameters: @MachineId varchar(100), @key int OUTPUT
+SET NOCOUNT ON;
+BEGIN TRAN;
+INSERT OR IGNORE INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('InterviewName', 0);
+UPDATE SEQNUMBERS SET LASTNUMBERUSED = LASTNUMBERUSED + 1 WHERE KEYCODE = 'InterviewName';
+SET @key = (SELECT LASTNUMBERUSED FROM SEQNUMBERS WHERE KEYCODE = 'InterviewName');
+COMMIT TRAN;

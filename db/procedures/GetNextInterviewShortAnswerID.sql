@@ -1,0 +1,14 @@
+-- GetNextInterviewShortAnswerID: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- Hands out the next key of InterviewShortAnswer (046 InterviewShortAnswer.vb, StringTableRowMapping through
+-- Utilities.CreateValueGenerator): the next number of KeyCode 'InterviewShortAnswer' in SEQNUMBERS (the key table
+-- of GetNextValue; a new KeyCode starts at 1).
+-- The ValueGenerator calls it on insert, through the batch SqlBuilder writes:
+--     Exec dbo.GetNextInterviewShortAnswerID '<machine id>', @InterviewShortAnswerID output
+-- MachineId is taken and not stored (one key table serves every machine).
+-- Parameters: @MachineId varchar(100), @key int OUTPUT
+SET NOCOUNT ON;
+BEGIN TRAN;
+INSERT OR IGNORE INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('InterviewShortAnswer', 0);
+UPDATE SEQNUMBERS SET LASTNUMBERUSED = LASTNUMBERUSED + 1 WHERE KEYCODE = 'InterviewShortAnswer';
+SET @key = (SELECT LASTNUMBERUSED FROM SEQNUMBERS WHERE KEYCODE = 'InterviewShortAnswer');
+COMMIT TRAN;

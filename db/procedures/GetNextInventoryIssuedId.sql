@@ -1,0 +1,14 @@
+-- GetNextInventoryIssuedId: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- Hands out the next key of INVENTORYISSUED and INVENTORYISSUEDESIGN (051
+-- Inventory/Mapping/InventoryIssuedMapping.vb, InventoryIssuedEsignMapping.vb), from one sequence: the next
+-- number of KeyCode 'INVENTORYISSUED' in SEQNUMBERS (the key table of GetNextValue; a new KeyCode starts at 1).
+-- The ValueGenerator calls it on insert, through the batch SqlBuilder writes:
+--     Exec dbo.GetNextInventoryIssuedId '<machine id>', @InventoryIssuedId output
+-- MachineId is taken and not stored (one key table serves every machine).
+-- Parameters: @MachineId varchar(100), @key int OUTPUT
+SET NOCOUNT ON;
+BEGIN TRAN;
+INSERT OR IGNORE INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('INVENTORYISSUED', 0);
+UPDATE SEQNUMBERS SET LASTNUMBERUSED = LASTNUMBERUSED + 1 WHERE KEYCODE = 'INVENTORYISSUED';
+SET @key = (SELECT LASTNUMBERUSED FROM SEQNUMBERS WHERE KEYCODE = 'INVENTORYISSUED');
+COMMIT TRAN;

@@ -1,0 +1,15 @@
+-- GetNextInventoryItemId: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- Hands out the next key of INVENTORYITEM, INVENTORYRETURNEDITEM and INVENTORYREPLACEMENT (051
+-- Inventory/Mapping/InventoryItemMapping.vb, InventoryReturnedItemMapping.vb, ReturnedItemMapping.vb,
+-- InventoryReplacementMapping.vb), from one sequence: the next number of KeyCode 'INVENTORYITEM' in SEQNUMBERS
+-- (the key table of GetNextValue; a new KeyCode starts at 1).
+-- The ValueGenerator calls it on insert, through the batch SqlBuilder writes:
+--     Exec dbo.GetNextInventoryItemId '<machine id>', @InventoryItemId output
+-- MachineId is taken and not stored (one key table serves every machine).
+-- Parameters: @MachineId varchar(100), @key int OUTPUT
+SET NOCOUNT ON;
+BEGIN TRAN;
+INSERT OR IGNORE INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('INVENTORYITEM', 0);
+UPDATE SEQNUMBERS SET LASTNUMBERUSED = LASTNUMBERUSED + 1 WHERE KEYCODE = 'INVENTORYITEM';
+SET @key = (SELECT LASTNUMBERUSED FROM SEQNUMBERS WHERE KEYCODE = 'INVENTORYITEM');
+COMMIT TRAN;

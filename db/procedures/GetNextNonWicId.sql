@@ -1,0 +1,14 @@
+-- GetNextNonWicId: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- Hands out the next key of NonWicWoman and NonWicWomanInfant (012 Mapping/NonWicWomanMapping.vb,
+-- NonWicInfantMapping.vb), from one sequence: the next number of KeyCode 'NONWIC' in SEQNUMBERS (the key table of
+-- GetNextValue; a new KeyCode starts at 1).
+-- The ValueGenerator calls it on insert, through the batch SqlBuilder writes:
+--     Exec dbo.GetNextNonWicId '<machine id>', @NonWicWomanId output
+-- MachineId is taken and not stored (one key table serves every machine).
+-- Parameters: @MachineId varchar(100), @key int OUTPUT
+SET NOCOUNT ON;
+BEGIN TRAN;
+INSERT OR IGNORE INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('NONWIC', 0);
+UPDATE SEQNUMBERS SET LASTNUMBERUSED = LASTNUMBERUSED + 1 WHERE KEYCODE = 'NONWIC';
+SET @key = (SELECT LASTNUMBERUSED FROM SEQNUMBERS WHERE KEYCODE = 'NONWIC');
+COMMIT TRAN;
