@@ -109,7 +109,7 @@ Public Class FundFinancialAccounts
 
     Default Public ReadOnly Property Item(ByVal index As Integer) As FundFinancialAccount
         Get
-            Return CType(MyBase.Obj_Item(index), FundFinancialAccount)
+            Return CType(MyBase.Item(index), FundFinancialAccount)
         End Get
 
     End Property

@@ -8,7 +8,7 @@ Public Class FundObligationVariants
 
     Default Public ReadOnly Property Item(ByVal index As Integer) As FundObligationVariant
         Get
-            Return CType(MyBase.Obj_Item(index), FundObligationVariant)
+            Return CType(MyBase.Item(index), FundObligationVariant)
         End Get
 
     End Property

@@ -8,7 +8,7 @@ Public Class Funds
 
     Default Public ReadOnly Property Item(ByVal index As Integer) As Fund
         Get
-            Return CType(MyBase.Obj_Item(index), Fund)
+            Return CType(MyBase.Item(index), Fund)
         End Get
 
     End Property

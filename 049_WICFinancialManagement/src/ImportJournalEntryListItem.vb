@@ -138,7 +138,7 @@ Public Class ImportJournalEntryListItems
 
     Default Public ReadOnly Property Item(ByVal index As Integer) As ImportJournalEntryListItem
         Get
-            Return CType(MyBase.Obj_Item(index), ImportJournalEntryListItem)
+            Return CType(MyBase.Item(index), ImportJournalEntryListItem)
         End Get
 
     End Property

@@ -9,7 +9,7 @@ Public Class JournalEntries
 
     Default Public ReadOnly Property Item(ByVal index As Integer) As JournalEntry
         Get
-            Return CType(MyBase.Obj_Item(index), JournalEntry)
+            Return CType(MyBase.Item(index), JournalEntry)
         End Get
 
     End Property

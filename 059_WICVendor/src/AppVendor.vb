@@ -31,7 +31,7 @@ Public Class AppVendor
     ''' Copies the listed vendor fields onto this application row. FollowUpActivityId is not
     ''' copied, so it must be set separately, and any field not listed keeps its current value.
     ''' </summary>
-    Public Sub Copy(ByVal obj As Vendor_App)
+    Public Overloads Sub Copy(ByVal obj As Vendor_App)
 
         With obj
             Me.AccountNumber = .AccountNumber

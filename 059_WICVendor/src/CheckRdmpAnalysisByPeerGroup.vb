@@ -18,6 +18,15 @@ Public Class CheckRdmpAnalysisByPeerGroup
         End Set
     End Property
 
+    ''' <summary>
+    ''' The SQL Server connection of this manager's DBHelper.
+    ''' </summary>
+    Private ReadOnly Property DatabaseConnection() As SqlConnection
+        Get
+            Return CType(DBHelper.DatabaseConnection, SqlConnection)
+        End Get
+    End Property
+
     Public Sub New()
         mDs = New dsCheckRdmpAnalysisByPeerGroup
     End Sub

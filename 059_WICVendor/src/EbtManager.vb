@@ -140,7 +140,7 @@ End Class
 
 
 ''' <summary>
-''' Only carries its dataset. No queries are built here.
+''' Carries the dataset of categories that still need an initial MAR value and loads it.
 ''' </summary>
 Public Class EBTMARCats
 
@@ -169,6 +169,48 @@ Public Class EBTMARCats
 
     Public Sub New(ByVal EBTDataSet As dsEBTMARCats)
         ds = EBTDataSet
+    End Sub
+
+    ''' <summary>
+    ''' Adds one row for each peer group and EBT category whose authorized products became
+    ''' active (StartDate) between startDate and endDate and still have no MAR above zero in
+    ''' that peer group: Cnt is how many such products the category has; CurrentMar stays null
+    ''' until a value is entered. Cash value benefit products (category 19) take no MAR.
+    ''' </summary>
+    Public Sub LoadMARCats(ByVal startDate As Date, ByVal endDate As Date)
+        Dim sql As New System.Text.StringBuilder
+        sql.Append("SELECT CONVERT(varchar(10), PG.PEERGROUP) AS PeerGroup, UPC.FOODCATEGORYCD AS Cat, " & vbNewLine)
+        sql.Append("       MAX(CS.FOODCATDESCRIPTION) AS CatDesc, COUNT(*) AS Cnt " & vbNewLine)
+        sql.Append("FROM dbo.EBTAUTHORIZEDUPC UPC " & vbNewLine)
+        sql.Append("CROSS JOIN dbo.PEERGROUP PG " & vbNewLine)
+        sql.Append("LEFT JOIN dbo.EBTFOODCATSUBCATEGORY CS ON CS.FOODCATEGORYCD = UPC.FOODCATEGORYCD " & vbNewLine)
+        sql.Append("                                   AND CS.FOODSUBCATEGORYCD = UPC.FOODSUBCATEGORYCD " & vbNewLine)
+        sql.Append("WHERE UPC.STARTDATE BETWEEN @StartDate AND @EndDate " & vbNewLine)
+        sql.Append("  AND UPC.FOODCATEGORYCD IS NOT NULL AND UPC.FOODCATEGORYCD <> @CvbCategory " & vbNewLine)
+        sql.Append("  AND NOT EXISTS (SELECT 1 FROM dbo.EBTMAR M " & vbNewLine)
+        sql.Append("                  WHERE M.PEERGROUP = PG.PEERGROUP " & vbNewLine)
+        sql.Append("                    AND CONVERT(bigint, M.UPCCD) = CONVERT(bigint, UPC.UPCCD) " & vbNewLine)
+        sql.Append("                    AND M.MARUPC > 0) " & vbNewLine)
+        sql.Append("GROUP BY PG.PEERGROUP, UPC.FOODCATEGORYCD " & vbNewLine)
+        sql.Append("ORDER BY PG.PEERGROUP, UPC.FOODCATEGORYCD ")
+
+        Dim command As New System.Data.SqlClient.SqlCommand(sql.ToString, CType(DBHelper.DatabaseConnection, System.Data.SqlClient.SqlConnection))
+        Try
+            If DBHelper.inTransaction Then
+                command.Transaction = CType(DBHelper.Transaction, System.Data.SqlClient.SqlTransaction)
+            End If
+            command.Parameters.Add("@StartDate", SqlDbType.DateTime).Value = startDate
+            command.Parameters.Add("@EndDate", SqlDbType.DateTime).Value = endDate
+            command.Parameters.Add("@CvbCategory", SqlDbType.VarChar, 2).Value = "19"
+            Using adapter As New System.Data.SqlClient.SqlDataAdapter(command)
+                adapter.Fill(ds.MARCats)
+            End Using
+        Finally
+            command.Dispose()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
     End Sub
 
 End Class
@@ -205,6 +247,61 @@ Public Class EBTMAROverride
 
     Public Sub New(ByVal EBTMAROverrideDataSet As dsEBTMAROverride)
         ds = EBTMAROverrideDataSet
+    End Sub
+
+    ''' <summary>
+    ''' Adds one row for each authorized product of the peer group, oldest activation first:
+    ''' its category and subcategory, description, quantity and unit, the MAR in force now
+    ''' (CurrentMAR, with its category MAR) and the one before it (PreviousMAR), 0 where there
+    ''' is none, and the product's MAR calculation method. onlyZeroValues keeps the products
+    ''' with no MAR above zero; onlyActivatedInPeriod keeps those whose StartDate falls
+    ''' between startDate and endDate.
+    ''' </summary>
+    Public Sub LoadMAROverride(ByVal startDate As Date, ByVal endDate As Date, ByVal peerGroup As String, _
+                               ByVal onlyZeroValues As Boolean, ByVal onlyActivatedInPeriod As Boolean)
+        Dim sql As New System.Text.StringBuilder
+        sql.Append("SELECT PG.PEERGROUP AS PeerGroup, UPC.FOODCATEGORYCD AS Cat, UPC.FOODSUBCATEGORYCD AS Subcat, " & vbNewLine)
+        sql.Append("       CS.FOODSUBCATDESCRIPTION AS SubcatDesc, CONVERT(bigint, UPC.UPCCD) AS UPC, " & vbNewLine)
+        sql.Append("       UPC.UPCDESCRIPTION AS UPCDescription, UPC.QUANTITY AS Quantity, UPC.UNITOFMEASURECD AS UnitOfMeasureCD, " & vbNewLine)
+        sql.Append("       ISNULL(CUR.MARUPC, 0) AS CurrentMAR, ISNULL(PRV.MARUPC, 0) AS PreviousMAR, " & vbNewLine)
+        sql.Append("       ISNULL(CUR.MARCATSUBCAT, 0) AS CategoryMAR, 0 AS AveragePrice, 0 AS StandardDev, " & vbNewLine)
+        sql.Append("       ' ' AS Flag, UPC.MARCALCMETHOD AS CalculationMethod " & vbNewLine)
+        sql.Append("FROM dbo.EBTAUTHORIZEDUPC UPC " & vbNewLine)
+        sql.Append("JOIN dbo.PEERGROUP PG ON PG.PEERGROUP = @PeerGroup " & vbNewLine)
+        sql.Append("LEFT JOIN dbo.EBTFOODCATSUBCATEGORY CS ON CS.FOODCATEGORYCD = UPC.FOODCATEGORYCD " & vbNewLine)
+        sql.Append("                                   AND CS.FOODSUBCATEGORYCD = UPC.FOODSUBCATEGORYCD " & vbNewLine)
+        sql.Append("LEFT JOIN dbo.EBTMAR CUR ON CUR.PEERGROUP = PG.PEERGROUP AND CONVERT(bigint, CUR.UPCCD) = CONVERT(bigint, UPC.UPCCD) " & vbNewLine)
+        sql.Append("      AND CUR.ACTIVEDATE = (SELECT MAX(M.ACTIVEDATE) FROM dbo.EBTMAR M " & vbNewLine)
+        sql.Append("                            WHERE M.PEERGROUP = PG.PEERGROUP AND M.UPCCD = CUR.UPCCD AND M.ACTIVEDATE <= GETDATE()) " & vbNewLine)
+        sql.Append("LEFT JOIN dbo.EBTMAR PRV ON PRV.PEERGROUP = PG.PEERGROUP AND PRV.UPCCD = CUR.UPCCD " & vbNewLine)
+        sql.Append("      AND PRV.ACTIVEDATE = (SELECT MAX(M.ACTIVEDATE) FROM dbo.EBTMAR M " & vbNewLine)
+        sql.Append("                            WHERE M.PEERGROUP = PG.PEERGROUP AND M.UPCCD = CUR.UPCCD AND M.ACTIVEDATE < CUR.ACTIVEDATE) " & vbNewLine)
+        sql.Append("WHERE UPC.ALLOWABLE = 'Y' AND UPC.FOODCATEGORYCD IS NOT NULL AND UPC.FOODSUBCATEGORYCD IS NOT NULL " & vbNewLine)
+        If onlyZeroValues Then
+            sql.Append("  AND ISNULL(CUR.MARUPC, 0) = 0 " & vbNewLine)
+        End If
+        If onlyActivatedInPeriod Then
+            sql.Append("  AND UPC.STARTDATE BETWEEN @StartDate AND @EndDate " & vbNewLine)
+        End If
+        sql.Append("ORDER BY UPC.STARTDATE, UPC.UPCCD ")
+
+        Dim command As New System.Data.SqlClient.SqlCommand(sql.ToString, CType(DBHelper.DatabaseConnection, System.Data.SqlClient.SqlConnection))
+        Try
+            If DBHelper.inTransaction Then
+                command.Transaction = CType(DBHelper.Transaction, System.Data.SqlClient.SqlTransaction)
+            End If
+            command.Parameters.Add("@PeerGroup", SqlDbType.Int).Value = CInt(peerGroup)
+            command.Parameters.Add("@StartDate", SqlDbType.DateTime).Value = startDate
+            command.Parameters.Add("@EndDate", SqlDbType.DateTime).Value = endDate
+            Using adapter As New System.Data.SqlClient.SqlDataAdapter(command)
+                adapter.Fill(ds.MAROverride)
+            End Using
+        Finally
+            command.Dispose()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
     End Sub
 
 #Region "Public Methods"
@@ -277,6 +374,27 @@ Public Class EBTMARVariables
 
     Public Sub New(ByVal EBTMARVariables As dsEBTMARVariables)
         ds = EBTMARVariables
+    End Sub
+
+    ''' <summary>
+    ''' Adds every stored settings row from dbo.EBTMARVARIABLE, each flagged " " (saved).
+    ''' </summary>
+    Public Sub LoadMARVariables()
+        Dim sql As New System.Text.StringBuilder
+        sql.Append("SELECT EBTMARVARIABLEID AS EBTMARVariableID, DAYSBETWEENRECALCULATIONS AS DaysBetweenRecalculations, " & vbNewLine)
+        sql.Append("       MINCLAIMSBEFOREACCEPT AS MinClaimsBeforeAccept, STDDEVABOVEMEAN AS StdDevAboveMean, " & vbNewLine)
+        sql.Append("       MAXPERCENTTOLERANCE AS MaxPercentTolerance, DAYSINPASTTOEVALUATE AS DaysInPastToEvaluate, " & vbNewLine)
+        sql.Append("       LASTMARCALCULATION AS LastMARCalculation, CREATEUSERID AS CreateUserID, CREATEDTTM AS CreateDateTime, " & vbNewLine)
+        sql.Append("       MODIFYUSERID AS ModifyUserID, MODIFYDTTM AS ModifyDateTime, ' ' AS Flag " & vbNewLine)
+        sql.Append("FROM dbo.EBTMARVARIABLE ")
+        Try
+            Dim table As DataTable = ds.MARVariables
+            DBHelper.FillTable(sql.ToString, table)
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
     End Sub
 
 #Region "Public Methods"
@@ -450,14 +568,32 @@ Public Class EBTNotification
         ds = EBTNotificationDataSet
     End Sub
 
+    ''' <summary>
+    ''' Adds every stored notification row from dbo.EBTNOTIFICATION, each flagged " " (saved).
+    ''' </summary>
+    Public Sub LoadEBTNotification()
+        Dim sql As New System.Text.StringBuilder
+        sql.Append("SELECT NOTIFICATIONID AS NotificationID, FIRSTNAME AS FirstName, LASTNAME AS LastName, " & vbNewLine)
+        sql.Append("       EMAIL AS Email, PROCESSTYPE AS ProcessType, ' ' AS Flag " & vbNewLine)
+        sql.Append("FROM dbo.EBTNOTIFICATION ")
+        Try
+            Dim table As DataTable = ds.EBTNotification
+            DBHelper.FillTable(sql.ToString, table)
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Sub
+
 #Region "Public Methods"
 
     Public Sub AddEBTNotificationRow(ByVal firstName As String, ByVal lastName As String, ByVal email As String, ByVal processType As String)
         Dim row As dsEBTNotification.EBTNotificationRow = ds.EBTNotification.NewEBTNotificationRow
         row.NotificationID = GetNextNotificationID()
-        row.FirstName = Utilities.IsItNull(firstName)
-        row.LastName = Utilities.IsItNull(lastName)
-        row.Email = Utilities.IsItNull(email)
+        row.FirstName = Common.Utilities.IsItNull(firstName)
+        row.LastName = Common.Utilities.IsItNull(lastName)
+        row.Email = Common.Utilities.IsItNull(email)
         row.ProcessType = processType
         row.Flag = "I"
         ds.EBTNotification.Rows.Add(row)
@@ -634,7 +770,7 @@ Public Class EBTRedemption
     ''' <param name="endDate">An End Date.</param>
     ''' --------------------------------------------------------------------------------
     Private Function SqlWhere(ByVal startDate As Date, ByVal endDate As Date, _
-        ByVal complianceBuys As Utilities.PurchaseType, ByVal vendorID As String, _
+        ByVal complianceBuys As Common.Utilities.PurchaseType, ByVal vendorID As String, _
         ByVal cardNumber As String, ByVal upcCode As String, _
         ByVal strFoodCategoryCd As String, ByVal strFoodSubCategoryCd As String, ByVal participationMonth As String) As String
 
@@ -648,10 +784,10 @@ Public Class EBTRedemption
 
         'Add compliance buy criteria
         Select Case complianceBuys
-            Case Utilities.PurchaseType.NoComplianceBuys 'No compliance buys
+            Case Common.Utilities.PurchaseType.NoComplianceBuys 'No compliance buys
                 whereClause += " AND CFI.FOODINSTRUMENTID IS NULL "
 
-            Case Utilities.PurchaseType.ComplianceBuysOnly 'Compliance buys only
+            Case Common.Utilities.PurchaseType.ComplianceBuysOnly 'Compliance buys only
                 whereClause += " AND CFI.FOODINSTRUMENTID IS NOT NULL "
 
         End Select

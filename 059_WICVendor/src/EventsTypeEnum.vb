@@ -38,4 +38,15 @@ Public Enum EventsTypeEnum As Integer
     Claim = 60
     ComplianceInvestigation = 68
     EducationalBuy = 72
+    ' Type names Occurence and the delete code test for, though no event type of that kind is in
+    ' the type list above. The negative values match no stored type, so those arms stay idle;
+    ' they are kept apart from the real values so that GetValues lists no type twice.
+    IDRecord = -1
+    Other_Application = -2
+    Closure = -3
+    Warning_Letter = -4
+    Sanction = -5
+    Jeopardy = -6
+    FollowUp_Letter = -7
+    Affiliate_Change = -8
 End Enum

@@ -45,7 +45,7 @@ Public Class FiscalYear
         mVendorId = ""
         ' The default is taken from the clock when InitObject runs. Two objects set up on
         ' either side of a year boundary therefore start with different years.
-        mYear = Utilities.GetCurrentFiscalYear()
+        mYear = Common.Utilities.GetCurrentFiscalYear()
     End Sub
 
 #End Region

@@ -4,6 +4,19 @@ Public Class FollowupActivity
     Inherits Occurence
 
     ''' <summary>
+    ''' The activity types the manager creates by name, as values of FollowupActivitiesTypeEnum.
+    ''' </summary>
+    Public Enum KnownFollowupTypes
+        Violation = FollowupActivitiesTypeEnum.ViolationFound
+        Sanction = FollowupActivitiesTypeEnum.SanctionAssessed
+        Fine = FollowupActivitiesTypeEnum.Fine
+        ResolvedComplaint = FollowupActivitiesTypeEnum.ComplaintsResolved
+        CorrectiveActionPlan = FollowupActivitiesTypeEnum.CorrectiveActionPlan
+        CorrectiveAction = FollowupActivitiesTypeEnum.CorrectiveAction
+    End Enum
+
+
+    ''' <summary>
     ''' Marks this occurrence as a follow-up activity rather than an event.
     ''' </summary>
     Public Overrides ReadOnly Property IsEvent() As Boolean

@@ -162,9 +162,9 @@ Public Class LowVarianceVendorSummary
         Finally
             ' The connection is closed only outside a transaction, so a caller's open transaction
             ' keeps its connection.
-            If (Not CDS.DBHelper.inTransaction) Then
-                If (CDS.DBHelper.DatabaseConnection.State = ConnectionState.Open) Then
-                    CDS.DBHelper.DatabaseConnection.Close()
+            If (Not DBHelper.inTransaction) Then
+                If (DBHelper.DatabaseConnection.State = ConnectionState.Open) Then
+                    DBHelper.DatabaseConnection.Close()
                 End If
             End If
         End Try
@@ -279,9 +279,9 @@ Public Class LowVarianceVendorSummary
         Catch ex As System.Exception
             Throw ex
         Finally
-            If (Not CDS.DBHelper.inTransaction) Then
-                If (CDS.DBHelper.DatabaseConnection.State = ConnectionState.Open) Then
-                    CDS.DBHelper.DatabaseConnection.Close()
+            If (Not DBHelper.inTransaction) Then
+                If (DBHelper.DatabaseConnection.State = ConnectionState.Open) Then
+                    DBHelper.DatabaseConnection.Close()
                 End If
             End If
         End Try
@@ -311,9 +311,9 @@ Public Class LowVarianceVendorSummary
         Catch ex As System.Exception
             Throw ex
         Finally
-            If (Not CDS.DBHelper.inTransaction) Then
-                If (CDS.DBHelper.DatabaseConnection.State = ConnectionState.Open) Then
-                    CDS.DBHelper.DatabaseConnection.Close()
+            If (Not DBHelper.inTransaction) Then
+                If (DBHelper.DatabaseConnection.State = ConnectionState.Open) Then
+                    DBHelper.DatabaseConnection.Close()
                 End If
             End If
         End Try
@@ -470,9 +470,9 @@ Public Class LowVarianceVendorSummary
         Catch ex As System.Exception
             Throw ex
         Finally
-            If (Not CDS.DBHelper.inTransaction) Then
-                If (CDS.DBHelper.DatabaseConnection.State = ConnectionState.Open) Then
-                    CDS.DBHelper.DatabaseConnection.Close()
+            If (Not DBHelper.inTransaction) Then
+                If (DBHelper.DatabaseConnection.State = ConnectionState.Open) Then
+                    DBHelper.DatabaseConnection.Close()
                 End If
             End If
         End Try

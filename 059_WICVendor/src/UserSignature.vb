@@ -163,7 +163,7 @@ Public Class UserSignature
             ' Hashed from the uncompressed bytes, not the stored compressed ones, and cached until
             ' ClearSignatureData runs. A value assigned through the setter is returned as is.
             If (mSignatureHash Is Nothing) AndAlso Not (mUncompressedSignatureData Is Nothing) Then
-                mSignatureHash = Cryptography.ComputeHash(mUncompressedSignatureData, Cryptography.HashEngine.MD5)
+                mSignatureHash = Cryptography.ComputeHash(mUncompressedSignatureData, Cryptography.HashEngine.MD5Cng)
             End If
             Return mSignatureHash
         End Get

@@ -14,7 +14,7 @@ Imports WIC.Common
 
 Public Class VendorAlertDataManager
 
-    Inherits BusinessManagerBase
+    Inherits WIC.Common.BusinessManagerBase
 
 #Region "Data Structure"
 

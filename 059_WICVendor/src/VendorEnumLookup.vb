@@ -85,6 +85,24 @@ Public Enum FollowupActivitiesTypeEnum
     WaitingList = 73
     ContractIssued = 74
     AbuseNoted = 75
+    ' Activity type names Occurence and the delete code test for, though no activity type of that
+    ' kind is in the type list above. The negative values match no stored type, so those arms
+    ' stay idle; they are kept apart from the real values so that GetValues lists no type twice.
+    Complaint = -1
+    Appointment = -2
+    Letter = -3
+    Visit = -4
+    Letter_Receipt = -5
+    Letter_Deficient_Response = -6
+    IMPLT_CORRbyVendor = -7
+    IMPLT_CORR_PRIVATEbyVendor = -8
+    IMPLT_ResponseReceivedfromVendor = -9
+    IMPLT_ResponseBySystem = -10
+    IMPLT_Transfer = -11
+    IMPLT_OutgoingCorrespondence = -12
+    IMPLT_JeopardyDeterminationbyVendor = -13
+    IMPLT_ContractTerminationbyVendor = -14
+    IMPLT_NonVisitActivity = -15
 End Enum
 ''' <summary>
 ''' With no explicit values, members take 0 to 3 in declaration order, so reordering changes their

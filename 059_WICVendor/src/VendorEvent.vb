@@ -6,6 +6,14 @@
 <System.Xml.Serialization.XmlRoot("VendorEvent")> _
 Public Class VendorEvent : Inherits Occurence
 
+	''' <summary>
+	''' The event types the manager creates by name, as values of EventsTypeEnum.
+	''' </summary>
+	Public Enum KnownEventTypes
+		Sanction = EventsTypeEnum.SanctionAssesed
+	End Enum
+
+
 #Region "Base Property"
 	'    /// <summary>
 	'    /// Property to test if an Occurence of a sub is an Event or a Referral.

@@ -162,10 +162,10 @@ Public Class VendorInfo
             Dim xml As String = String.Empty
             ' If any type in the graph cannot be serialized, this throws and the exception
             ' reaches the caller; no partial copy is returned.
-            xml = Utilities.FromObjectToXML(Me)
+            xml = Common.Utilities.FromObjectToXML(Me)
             ' The VendorInfo created above is only used for its type; the object the
             ' serializer builds replaces it.
-            newObj = CType(Utilities.FromXMLToObject(xml, newObj.GetType), VendorInfo)
+            newObj = CType(Common.Utilities.FromXMLToObject(xml, newObj.GetType), VendorInfo)
 
         Catch ex As Exception
             Throw ex

@@ -1185,7 +1185,7 @@ Public Class VendorLetterItem
             Else
                 ' The untrimmed value is passed on. Only the blank test uses Trim, so
                 ' surrounding spaces reach the converter.
-                Return Utilities.ConvertStringToTime(mMeetingTime)
+                Return Common.Utilities.ConvertStringToTime(mMeetingTime)
             End If
         End Get
     End Property

@@ -301,7 +301,7 @@ Partial Public Class VendorManager
         Dim vEvent As New VendorEvent
         Dim followup As New EventFollowupObj
 
-        dictionaryListItems = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.TerminationReasonEnum, False, False)
+        dictionaryListItems = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.dcVendorTermReason, False, False)
 
         Try
             DBHelper.BeginTrans()
@@ -361,7 +361,7 @@ Partial Public Class VendorManager
                 End With
                 vEvent = New VendorEvent
                 vEvent = TerminateVendorStamp(startDate, Dictionary.GetListItemDescription _
-                                              (Dictionary.DictionaryCategoryEnum.StampDeactivationReasonEnum, 46, False), stmnti, True)
+                                              (Dictionary.DictionaryCategoryEnum.dcEventType, 46, False), stmnti, True)
             End If
 
 
@@ -419,7 +419,7 @@ Partial Public Class VendorManager
         Dim vevnt As New VendorEvent
         Dim evtfollow As New EventFollowupObj
 
-        det = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.TerminationReasonEnum, False, False)
+        det = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.dcVendorTermReason, False, False)
 
         Try
             DBHelper.BeginTrans()
@@ -488,7 +488,7 @@ Partial Public Class VendorManager
 
                     vevnt = New VendorEvent
                     vevnt = TerminateVendorStamp(startDate, Dictionary.GetListItemDescription _
-                                  (Dictionary.DictionaryCategoryEnum.StampDeactivationReasonEnum, 46, False), tspi1, isDisqualified)
+                                  (Dictionary.DictionaryCategoryEnum.dcEventType, 46, False), tspi1, isDisqualified)
                 Else
                     DBHelper.Save(tspi1)
                 End If

@@ -484,16 +484,16 @@ Partial Public Class VendorManager
         Return appeal
     End Function
 
-    Public Function GetApplicationSurveys() As WIC.VQS.BusinessObjects.Surveys
-        Dim surveys As WIC.VQS.BusinessObjects.Surveys
+    Public Function GetApplicationSurveys() As RALRIVEL.VQS.BusinessObjects.Surveys
+        Dim surveys As RALRIVEL.VQS.BusinessObjects.Surveys
         Try
-            surveys = New WIC.VQS.BusinessObjects.Surveys
+            surveys = New RALRIVEL.VQS.BusinessObjects.Surveys
             'add the filter
             Dim filters As New DRALENIA.BPDS.DataAccess.Filters
             ' Limits the result to surveys whose SurveyTypeCd is "AP".
             filters.Add(New DRALENIA.BPDS.DataAccess.Filter("SurveyTypeCd", "AP"))
 
-            DBHelper.Search(WIC.VQS.BusinessObjects.SurveyMapping.GetMappings, surveys, filters)
+            DBHelper.Search(RALRIVEL.VQS.BusinessObjects.SurveyMapping.GetMappings, surveys, filters)
         Catch e As Exception
             Throw e
         Finally

@@ -168,7 +168,7 @@ Partial Public Class VendorManager
             With fa
                 .VendorId = probation.VendorId
                 .StartDate = startDate
-                .Type = WicFollowupActivity.Probation
+                .Type = FollowupActivitiesTypeEnum.Probation
             End With
 
             'Update VENDOR_APP current status to show probation
@@ -177,7 +177,7 @@ Partial Public Class VendorManager
             statusFilters.Add(New Filter("Description", OperatorType.Equal, "Probation"), ComparerType.And)
             ' This takes the first vendor_status entry described as "Probation". If there is no
             ' such entry, indexing throws, and the catch rolls the transaction back.
-            status = LocalCache.Dictionary.GetList(LocalCache.Dictionary.DictionaryCategoryEnum.vendor_status, False, False).Search(statusFilters)(0)
+            status = LocalCache.Dictionary.GetList(LocalCache.Dictionary.DictionaryCategoryEnum.dcStatus, False, False).Search(statusFilters)(0)
             vendor.CurrentStatus = status.ExternalID
             SaveVendor_App(vendor)
 
@@ -325,7 +325,7 @@ Partial Public Class VendorManager
                     'get a reference for the violation.
                     Dim fa As FollowupActivity = GetFollowupActivity(er.FollowupActivityId)
                     If Not fa Is Nothing Then
-                        If fa.Type = WicFollowupActivity.NoncomplianceReported Then
+                        If fa.Type = FollowupActivitiesTypeEnum.ViolationFound Then
                             Dim v As Violation = GetViolation(er.FollowupActivityId)
                             If Not v Is Nothing Then
                                 monitoringVisit.AreasMonitored.SaveViolationID(v.ViolationTypeCode, v.ViolationId)

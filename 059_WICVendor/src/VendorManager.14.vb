@@ -23,7 +23,7 @@ Partial Public Class VendorManager
             With fa
                 .VendorId = monitoringVisit.VendorId
                 .StartDate = startDate
-                .Type = VendorFollowupType.MonitoringVisit
+                .Type = FollowupActivitiesTypeEnum.MonitoringVisit
 
                 ' The sanction points on the follow-up are the sum over all of the visit's
                 ' violations. Every violation's OccurredDate is set to the follow-up start
@@ -102,7 +102,7 @@ Partial Public Class VendorManager
                 For Each fifollowupRelationship As FollowupRelationship In fifollowupRelationships
                     FoodInstrumentMoc2155 = GetFollowupActivity(fifollowupRelationship.ChildFollowupActivityId)
                     If Not FoodInstrumentMoc2155 Is Nothing Then
-                        If FoodInstrumentMoc2155.Type = VendorFollowupType.FoodInstrumentMOC2155 Then
+                        If FoodInstrumentMoc2155.Type = FollowupActivitiesTypeEnum.ViolationFound Then
                             tempViolation = GetViolation(fifollowupRelationship.ChildFollowupActivityId)
                             If Not tempViolation Is Nothing Then
                                 monitoringVisit.AreasMonitored.SaveViolationID(tempViolation.ViolationTypeCode, tempViolation.ViolationId)

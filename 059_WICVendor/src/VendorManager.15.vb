@@ -73,7 +73,7 @@ Partial Public Class VendorManager
       sqlStatement.Append("  FROM PeerGroupFoodItem AS A " & vbCrLf)
       ' Peer group '0' is skipped here and is recalculated only in the state wide block below.
       sqlStatement.Append(" WHERE PeerGroup <> '0' ")
-      sqlStatement.Append(" AND A.DistributionItemID in ( Select DistributionItemID From FoodDistributionItem Where BaseFoodCategoryID <> '" & BaseFoodCategory.CashValue & "' )")
+      sqlStatement.Append(" AND A.DistributionItemID in ( Select DistributionItemID From FoodDistributionItem Where BaseFoodCategoryID <> '" & Enums.BaseFoodCategory.CashValue & "' )")
       ' ** check the distribution item id to see if it is cash valu the PeerGroupFoodItem is not create for cash value
       ' ** so data is not avilable in PeerGroupFoodItem for cash value and it cause the average price not correct
 
@@ -98,7 +98,7 @@ Partial Public Class VendorManager
       peerGroupFoodItemCriteria.Append("       A.ModifyDTTM = GETDATE() " & vbCrLf)
       peerGroupFoodItemCriteria.Append("  FROM PeerGroupFoodItem AS A " & vbCrLf)
       peerGroupFoodItemCriteria.Append(" WHERE PeerGroup <> '0' ")
-      peerGroupFoodItemCriteria.Append(" AND A.DistributionItemID in ( Select DistributionItemID From FoodDistributionItem Where BaseFoodCategoryID <> '" & BaseFoodCategory.CashValue & "' )")
+      peerGroupFoodItemCriteria.Append(" AND A.DistributionItemID in ( Select DistributionItemID From FoodDistributionItem Where BaseFoodCategoryID <> '" & Enums.BaseFoodCategory.CashValue & "' )")
 
       DBHelper.ExecuteDataSet(peerGroupFoodItemCriteria.ToString)
 
@@ -120,7 +120,7 @@ Partial Public Class VendorManager
         sqlWrP0_1.Append("       A.ModifyDTTM = GETDATE() " & vbCrLf)
         sqlWrP0_1.Append("  FROM PeerGroupFoodItem AS A " & vbCrLf)
         sqlWrP0_1.Append(" WHERE A.PeerGroup = '0' ")
-        sqlWrP0_1.Append(" AND A.DistributionItemID in ( Select DistributionItemID From FoodDistributionItem Where BaseFoodCategoryID <> '" & BaseFoodCategory.CashValue & "' )")
+        sqlWrP0_1.Append(" AND A.DistributionItemID in ( Select DistributionItemID From FoodDistributionItem Where BaseFoodCategoryID <> '" & Enums.BaseFoodCategory.CashValue & "' )")
 
         DBHelper.ExecuteDataSet(sqlWrP0_1.ToString)
 
@@ -138,7 +138,7 @@ Partial Public Class VendorManager
         sqlWrP0_2.Append("      B.ModifyDTTM = GETDATE()  " & vbCrLf)
         sqlWrP0_2.Append("  FROM PeerGroupFoodItem AS B  " & vbCrLf)
         sqlWrP0_2.Append(" WHERE PeerGroup = '0'  " & vbCrLf)
-        sqlWrP0_2.Append(" AND B.DistributionItemID in ( Select DistributionItemID From FoodDistributionItem Where BaseFoodCategoryID <> '" & BaseFoodCategory.CashValue & "' )")
+        sqlWrP0_2.Append(" AND B.DistributionItemID in ( Select DistributionItemID From FoodDistributionItem Where BaseFoodCategoryID <> '" & Enums.BaseFoodCategory.CashValue & "' )")
 
         DBHelper.ExecuteDataSet(sqlWrP0_2.ToString)
       End If
@@ -179,7 +179,7 @@ Partial Public Class VendorManager
             strOver50Sql.Append("   AND pgfi.DistributionItemID IN ")
             strOver50Sql.Append("       (SELECT DistributionItemID ")
             strOver50Sql.Append("          FROM FoodDistributionItem ")
-            strOver50Sql.Append("         WHERE BaseFoodCategoryID <> '" & BaseFoodCategory.CashValue & "' )")
+            strOver50Sql.Append("         WHERE BaseFoodCategoryID <> '" & Enums.BaseFoodCategory.CashValue & "' )")
             dsOver50Vender = DBHelper.ExecuteDataSet(strOver50Sql.ToString)
 
             If dsOver50Vender.Tables.Count > 0 AndAlso dsOver50Vender.Tables(0).Rows.Count > 0 Then

@@ -190,14 +190,14 @@ Partial Public Class VendorManager
     Public Function GetStateRegistrationListItems(ByVal Month As Integer, ByVal Year As Integer) As StateRegistrationListItems
         Dim stateRegistrationListItems As New StateRegistrationListItems
         Dim filters As New Filters
-        Dim objUtilities As Utilities
+        Dim objUtilities As Common.Utilities
         Try
             ' Convert the month and year into a date string.
             Dim dtDate As String = Month.ToString() & "/01/" & Year.ToString()
 
             If IsDate(dtDate) Then
-                Dim dtMonthStartDate As DateTime = Utilities.GetMonthStartDate(CDate(dtDate))
-                Dim dtMonthEndDate As DateTime = Utilities.GetMonthEndDate(CDate(dtDate))
+                Dim dtMonthStartDate As DateTime = Common.Utilities.GetMonthStartDate(CDate(dtDate))
+                Dim dtMonthEndDate As DateTime = Common.Utilities.GetMonthEndDate(CDate(dtDate))
                 ' The report lists entries enrolled strictly before the first day of the
                 ' requested month.
                 filters.Add(New Filter("EnrollmentDate", OperatorType.LessThan, CType(dtMonthStartDate, Object)), ComparerType.And)
@@ -297,7 +297,7 @@ Partial Public Class VendorManager
             With followupActivity
                 .VendorId = occurence.VendorId
                 .StartDate = startDate
-                .Type = FollowupActivityType.ComplianceBuy
+                .Type = FollowupActivitiesTypeEnum.ComplianceBuy
             End With
             followupActivity = SaveFollowupActivity(followupActivity)
             ' This must follow the save because it needs the FollowUpActivityId that

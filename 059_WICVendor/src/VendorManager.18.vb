@@ -179,7 +179,7 @@ Partial Public Class VendorManager
 
             ' Item(0) throws when no status entry has this description, and that exception
             ' rolls back the transaction before anything is committed.
-            ddli = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.VendorInventoryAuditStatus, False, False).Search(filterCol).Item(0)
+            ddli = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.dcEventType, False, False).Search(filterCol).Item(0)
 
             ' The follow-up is saved before the relationship because SaveRelationship needs
             ' its generated FollowUpActivityId.

@@ -42,7 +42,7 @@ Partial Public Class VendorManager
                             logItem.EventSanctionPoints = .SanctionPoints
                         End If
                         logItem.EventDescription = .Description
-                        logItem.EventType = LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.EventFollowupType, .Type.ToString, False)
+                        logItem.EventType = LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.dcEventType, .Type.ToString, False)
                         EventFALogListItems.Add(logItem)
                     End With
 
@@ -118,7 +118,7 @@ Partial Public Class VendorManager
                         logItem.FollowupCumulativeSanctionPoints += .SanctionPoints
                     End If
                     logItem.FollowupDescription = .Description
-                    logItem.FollowupType = LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.EventFollowupType, .Type.ToString, False)
+                    logItem.FollowupType = LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.dcEventType, .Type.ToString, False)
                     logItem.NumberToIndent = ChildLevel
                     ' The row is added before its children are walked, so the list is pre-order.
                     ' An event row is followed by its follow-ups at indent 1, and each follow-up's

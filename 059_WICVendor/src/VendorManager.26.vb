@@ -36,7 +36,7 @@ Partial Public Class VendorManager
                     eventFAlogItem.EventId = .EventId
                     eventFAlogItem.EventStartDate = .StartDate
                     eventFAlogItem.EventSanctionPoints = .SanctionPoints
-                    eventFAlogItem.EventType = Wic.LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.VENDOR_TYPE, .Type.ToString, False)
+                    eventFAlogItem.EventType = Wic.LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.dcEventType, .Type.ToString, False)
 
                     eventFALogItems.Add(eventFAlogItem)
                     If .FollowupActivities.Count > 0 Then
@@ -46,7 +46,7 @@ Partial Public Class VendorManager
                                 eventFAlogItem.FollowupId = .FollowUpActivityId
                                 eventFAlogItem.FollowupStartDate = .StartDate
                                 eventFAlogItem.FollowupSanctionPoints = .SanctionPoints
-                                eventFAlogItem.FollowupType = Wic.LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.FOLLOWUP_ACTIVITY_TYPES, .Type.ToString, False)
+                                eventFAlogItem.FollowupType = Wic.LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.dcEventType, .Type.ToString, False)
                                 eventFALogItems.Add(eventFAlogItem)
                                 ' Only one level below the follow-up is walked; follow-ups
                                 ' attached to a child are not added to the log.
@@ -61,7 +61,7 @@ Partial Public Class VendorManager
                                         eventFAlogItem.ChildFAId = .FollowUpActivityId
                                         eventFAlogItem.ChildFAStartDate = .StartDate
                                         eventFAlogItem.ChildFASanctionPoints = .SanctionPoints
-                                        eventFAlogItem.ChildFAType = Wic.LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.FOLLOWUP_ACTIVITY_TYPES, .Type.ToString, False)
+                                        eventFAlogItem.ChildFAType = Wic.LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.dcEventType, .Type.ToString, False)
                                         eventFAlogItem.NumberToIndent = FAIndex
                                     End With
                                     eventFALogItems.Add(eventFAlogItem)
@@ -141,7 +141,7 @@ Partial Public Class VendorManager
 
     End Function
 
-    Public Function GetVendorGeographicAreaMode() As Utilities.VendorGeographicAreaMode
+    Public Function GetVendorGeographicAreaMode() As Common.Utilities.VendorGeographicAreaMode
 
         Dim cmd As SqlCommand = Nothing
 
@@ -153,7 +153,7 @@ Partial Public Class VendorManager
             ' ExecuteScalar reads the first column of the first row. No rows gives Nothing,
             ' which converts to 0. A DBNull value throws.
             Dim areaMode As Integer = CType(cmd.ExecuteScalar, Integer)
-            Return CType(areaMode, Utilities.VendorGeographicAreaMode)
+            Return CType(areaMode, Common.Utilities.VendorGeographicAreaMode)
 
 
         Catch ex As Exception
@@ -169,7 +169,7 @@ Partial Public Class VendorManager
         End Try
     End Function
 
-    Public Function SaveVendorGeographicAreaMode(ByVal areaMode As Utilities.VendorGeographicAreaMode) As Utilities.VendorGeographicAreaMode
+    Public Function SaveVendorGeographicAreaMode(ByVal areaMode As Common.Utilities.VendorGeographicAreaMode) As Common.Utilities.VendorGeographicAreaMode
 
         Dim cmd As SqlCommand = Nothing
 
@@ -182,7 +182,7 @@ Partial Public Class VendorManager
             Dim retVal As Integer = CType(cmd.ExecuteScalar, Integer)
             ' The returned mode is whatever the procedure selects back, not the value passed
             ' in.
-            Return CType(retVal, Utilities.VendorGeographicAreaMode)
+            Return CType(retVal, Common.Utilities.VendorGeographicAreaMode)
 
         Catch ex As Exception
             Throw ex

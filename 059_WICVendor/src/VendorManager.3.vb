@@ -8,6 +8,9 @@ Imports WIC.Common
 Partial Public Class VendorManager
     Inherits BusinessManagerBase
 
+    Private Const ZERO As Integer = 0
+    Private Const TWO As Integer = 2
+
     ' This routine gets all the wholesalers from the database 
     Public Function GetWholesalers(ByVal type As Integer) As Wholesalers
         Dim wholesalerList As New Wholesalers

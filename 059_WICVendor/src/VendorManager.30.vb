@@ -340,7 +340,7 @@ Partial Public Class VendorManager
                 With fa
                     .VendorId = VendorID
                     .StartDate = StartDate
-                    .Type = FollowupActivityType.CustomActivity
+                    .Type = FollowupActivitiesTypeEnum.CertificationStep
                     ' For example, step 12 gives a Tag of "StepID=12|Date=" followed by the
                     ' short date.
                     .Tag = "StepID=" & StepID & "|Date=" & ActivityDate.ToShortDateString
@@ -397,7 +397,7 @@ Partial Public Class VendorManager
                     Else
                         .Description = "DENIED"
                     End If
-                    .Type = FollowupActivityType.CostContainment
+                    .Type = FollowupActivitiesTypeEnum.CostContainment
                 End With
 
                 ' The activity is saved before the relationship and the CostContainment row,

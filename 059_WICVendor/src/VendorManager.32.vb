@@ -29,9 +29,9 @@ Partial Public Class VendorManager
 
             ' Find out if ParentId is ancestor of an event. Here ParentId can be 
             ' VisitId, FinaId
-            visits = GetAncestorEventFollowup(VendorID, ParentID, False, CStr(EventTypes.VisitPWA) & "," & _
-                                                                         CStr(EventTypes.CivilMonetaryPenalty) & "," & _
-                                                                         CStr(EventTypes.Fine))
+            visits = GetAncestorEventFollowup(VendorID, ParentID, False, CStr(EventsTypeEnum.Claim) & "," & _
+                                                                         CStr(FollowupActivitiesTypeEnum.CivilMoneyPenalty) & "," & _
+                                                                         CStr(FollowupActivitiesTypeEnum.Fine))
 
             ' Only the first ancestor row is used, even if more are returned.
             If Not visits Is Nothing AndAlso visits.Tables.Count > 0 AndAlso visits.Tables(0).Rows.Count > 0 Then
@@ -51,7 +51,7 @@ Partial Public Class VendorManager
                     ' collected amount, so each column can be summed on its own. For example, a
                     ' 500 fine with a 100 rescission and a 400 collection sums to 500 / 100 / 400.
                     Select Case parentTypeID
-                        Case CStr(EventTypes.VisitPWA)
+                        Case CStr(EventsTypeEnum.Claim)
                             .Append("SELECT E.VENDORID," & ControlChars.NewLine)
                             .Append("		E.CLAIMID                   AS  ACTIVITYID, " & ControlChars.NewLine)
                             .Append("       D.[DESCRIPTION]             AS  EVENTDESC, " & ControlChars.NewLine)
@@ -63,7 +63,7 @@ Partial Public Class VendorManager
                             .Append("JOIN   DBO.REFERENCEDICTIONARY     D   ON  D.EXTERNALID                =   " & parentTypeID & ControlChars.NewLine)
                             .Append("                                      AND  D.CATEGORY                  =   'EVENTTYPE' " & ControlChars.NewLine)
                             .Append("WHERE  E.CLAIMID					=	" & parentActivityID & ControlChars.NewLine)
-                        Case CStr(EventTypes.CivilMonetaryPenalty)
+                        Case CStr(FollowupActivitiesTypeEnum.CivilMoneyPenalty)
                             .Append("SELECT E.VENDORID," & ControlChars.NewLine)
                             .Append("       E.CIVILMONEYPENALTYID       AS  ACTIVITYID, " & ControlChars.NewLine)
                             .Append("       D.[DESCRIPTION]             AS  EVENTDESC, " & ControlChars.NewLine)
@@ -75,7 +75,7 @@ Partial Public Class VendorManager
                             .Append("JOIN   DBO.REFERENCEDICTIONARY     D   ON  D.EXTERNALID                =   " & parentTypeID & ControlChars.NewLine)
                             .Append("                                      AND  D.CATEGORY                  =   'EVENTTYPE' " & ControlChars.NewLine)
                             .Append("WHERE  E.CIVILMONEYPENALTYID		=	" & parentActivityID & ControlChars.NewLine)
-                        Case CStr(EventTypes.Fine)
+                        Case CStr(FollowupActivitiesTypeEnum.Fine)
                             ' This is going to be a union query 
                             .Append("SELECT E.VENDORID," & ControlChars.NewLine)
                             .Append("	    E.FINEID	                AS  ACTIVITYID, " & ControlChars.NewLine)
@@ -97,7 +97,7 @@ Partial Public Class VendorManager
                 End With
 
                 ' The type filter is passed as a parenthesised, comma-separated list.
-                rescs = GetFollowupActivitiesForAncestor(parentActivityID, "(" & CInt(EventTypes.Rescission) & "," & CInt(EventTypes.CollectionVisit) & ")")
+                rescs = GetFollowupActivitiesForAncestor(parentActivityID, "(" & CInt(FollowupActivitiesTypeEnum.Rescission) & "," & CInt(FollowupActivitiesTypeEnum.Collection) & ")")
 
                 If Not rescs Is Nothing AndAlso rescs.Tables.Count > 0 AndAlso rescs.Tables(0).Rows.Count > 0 Then
 
@@ -109,7 +109,7 @@ Partial Public Class VendorManager
 
                         activityType = CStr(dr.Item("Type"))
                         Select Case activityType
-                            Case CStr(EventTypes.Rescission)
+                            Case CStr(FollowupActivitiesTypeEnum.Rescission)
                                 With sqb
                                     .Append("UNION ALL" & vbNewLine)
                                     .Append(" " & vbNewLine)
@@ -126,7 +126,7 @@ Partial Public Class VendorManager
                                     .Append("WHERE  E.RESCISSIONID				 =	 '" & dr("FollowUpActivityId") & "'" & ControlChars.NewLine)
                                     .Append(" " & vbNewLine)
                                 End With
-                            Case CStr(EventTypes.CollectionVisit)
+                            Case CStr(FollowupActivitiesTypeEnum.Collection)
                                 With sqb
                                     .Append(" " & vbNewLine)
                                     .Append("UNION ALL" & vbNewLine)
@@ -485,7 +485,7 @@ Partial Public Class VendorManager
                 .VendorId = Rescn.VendorID
                 ' Rescission is the follow-up type the summary method asks for and unions in as a
                 ' rescinded amount.
-                .Type = EventTypes.Rescission
+                .Type = FollowupActivitiesTypeEnum.Rescission
                 .StartDate = StartDate
             End With
 

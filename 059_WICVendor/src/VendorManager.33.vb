@@ -310,7 +310,7 @@ Partial Public Class VendorManager
             fa = New FollowupActivity
             With fa
                 .VendorId = Fine.VendorID
-                .Type = WIC.Common.FollowupActivityType.VendorFine
+                .Type = FollowupActivitiesTypeEnum.Fine
                 .StartDate = StartDate
             End With
 
@@ -456,7 +456,7 @@ Partial Public Class VendorManager
             fa = New FollowupActivity
             With fa
                 .VendorId = CMP.VendorID
-                .Type = WIC.Common.FollowupActivityType.VendorCivilMoneyPenalty
+                .Type = FollowupActivitiesTypeEnum.CivilMoneyPenalty
                 .StartDate = StartDate
 
             End With
@@ -521,7 +521,7 @@ Partial Public Class VendorManager
                 .VendorId = Claim.VendorID
                 .Description = Description
                 .StartDate = StartDate
-                .Type = WIC.Common.EventType.VendorClaim
+                .Type = EventsTypeEnum.Claim
                 .CreateUserId = Claim.CreateUserID
                 .ModifyUserId = Claim.ModifyUserID
             End With
@@ -561,7 +561,7 @@ Partial Public Class VendorManager
                 .VendorId = Claim.VendorID
                 .Description = Description
                 .StartDate = StartDate
-                .Type = WIC.Common.EventType.VendorClaim
+                .Type = EventsTypeEnum.Claim
                 .CreateUserId = Claim.CreateUserID
                 .ModifyUserId = Claim.ModifyUserID
             End With

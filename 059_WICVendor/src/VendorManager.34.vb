@@ -12,6 +12,58 @@ Partial Public Class VendorManager
     Inherits BusinessManagerBase
 
     ''' <summary>
+    ''' Every compliance buy participant, in the column order SaveComplianceBuyParticipants reads
+    ''' back: id, first name, middle initial, last name, StateWicId, the create and modify
+    ''' audit columns, then PKey (the id again), InUse (1 when a compliance buy names the
+    ''' participant's StateWicId, so it may not be deleted) and Name ("First Last").
+    ''' </summary>
+    Public Function GetComplianceBuyParticipants() As DataTable
+        Try
+            Dim sql As New StringBuilder
+            sql.AppendLine("SELECT P.ComplianceBuyParticipantID, P.FirstName, P.MiddleInitial, P.LastName, P.StateWicId,")
+            sql.AppendLine("       P.CreateUserID, P.CreateDtTm, P.ModifyUserID, P.ModifyDtTm,")
+            sql.AppendLine("       P.ComplianceBuyParticipantID AS PKey,")
+            sql.AppendLine("       CASE WHEN EXISTS (SELECT 1 FROM ComplianceBuy CB WHERE CB.StateWicId = P.StateWicId) THEN 1 ELSE 0 END AS InUse,")
+            sql.AppendLine("       P.FirstName + ' ' + P.LastName AS Name")
+            sql.AppendLine("FROM ComplianceBuyParticipant P")
+            sql.AppendLine("ORDER BY P.LastName, P.FirstName")
+            Dim result As DataTable = DBHelper.ExecuteDataSet(sql.ToString).Tables(0).Copy()
+            result.TableName = "ComplianceBuyParticipant"
+            Return result
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Every compliance buy investigator, in the column order SaveComplianceBuyInvestigators
+    ''' reads back: id, first name, middle initial, last name, the create and modify audit
+    ''' columns, then PKey (the id again), InUse (1 when a compliance buy names the
+    ''' investigator, so it may not be deleted) and Name ("First Last").
+    ''' </summary>
+    Public Function GetComplianceBuyInvestigators() As DataTable
+        Try
+            Dim sql As New StringBuilder
+            sql.AppendLine("SELECT I.ComplianceBuyInvestigatorID, I.FirstName, I.MiddleInitial, I.LastName,")
+            sql.AppendLine("       I.CreateUserID, I.CreateDtTm, I.ModifyUserID, I.ModifyDtTm,")
+            sql.AppendLine("       I.ComplianceBuyInvestigatorID AS PKey,")
+            sql.AppendLine("       CASE WHEN EXISTS (SELECT 1 FROM ComplianceBuy CB WHERE CB.ComplianceBuyInvestigatorID = I.ComplianceBuyInvestigatorID) THEN 1 ELSE 0 END AS InUse,")
+            sql.AppendLine("       I.FirstName + ' ' + I.LastName AS Name")
+            sql.AppendLine("FROM ComplianceBuyInvestigator I")
+            sql.AppendLine("ORDER BY I.LastName, I.FirstName")
+            Dim result As DataTable = DBHelper.ExecuteDataSet(sql.ToString).Tables(0).Copy()
+            result.TableName = "ComplianceBuyInvestigator"
+            Return result
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Function
+
+    ''' <summary>
     ''' This function saves the compliance buy participant in the database.
     ''' </summary>
     ''' <param name="dt"></param>
@@ -26,7 +78,7 @@ Partial Public Class VendorManager
         Dim transStarted As Boolean = False
         Try
             Dim command As New SqlCommand("", DBHelper.DatabaseConnection)
-            Dim machineId As String = Utilities.GetMachineId
+            Dim machineId As String = Common.Utilities.GetMachineId
             Dim statement As New StringBuilder
             Dim value As New StringBuilder
             If (dt.Rows.Count > 0) Then
@@ -192,7 +244,7 @@ Partial Public Class VendorManager
         Dim transStarted As Boolean = False
         Try
             Dim command As New SqlCommand("", DBHelper.DatabaseConnection)
-            Dim machineId As String = Utilities.GetMachineId
+            Dim machineId As String = Common.Utilities.GetMachineId
             Dim statement As New StringBuilder
             Dim value As New StringBuilder
             If (dt.Rows.Count > 0) Then

@@ -18,8 +18,8 @@ Partial Public Class VendorManager
 
 #Region "GetUserSignature"
     Public Function GetUserSignature(Optional ByVal pUserIDs As String = Nothing,
-                                     Optional pLoadImageData = Nothing,
-                                     Optional pUseSingleTableView = Nothing) As DataSet
+                                     Optional pLoadImageData As Object = Nothing,
+                                     Optional pUseSingleTableView As Object = Nothing) As DataSet
 
         Dim dbCommand As SqlCommand = Nothing
 
@@ -152,9 +152,9 @@ Partial Public Class VendorManager
 
 #Region "GetMailMergeFields"
     Public Function GetMailMergeFields(ByVal pUserID As String,
-                                       Optional pCanUseOwnSignature = Nothing,
-                                       Optional pCanUseOtherSignatures = Nothing,
-                                       Optional pCanUseImagesAndLogos = Nothing) As DataSet
+                                       Optional pCanUseOwnSignature As Object = Nothing,
+                                       Optional pCanUseOtherSignatures As Object = Nothing,
+                                       Optional pCanUseImagesAndLogos As Object = Nothing) As DataSet
 
         Dim dbCommand As SqlCommand = Nothing
         Dim result As DataSet
@@ -247,7 +247,7 @@ Partial Public Class VendorManager
                                      Optional ByVal pVendorIds As String = Nothing,
                                      Optional ByVal pOverrideFields As String = Nothing,
                                      Optional ByVal pOverrideFieldValues As String = Nothing,
-                                     Optional pUseSingleTableView = Nothing) As DataSet
+                                     Optional pUseSingleTableView As Object = Nothing) As DataSet
 
         Dim dbCommand As SqlCommand = Nothing
         Dim result As DataSet
@@ -376,9 +376,9 @@ Partial Public Class VendorManager
     Public Sub CheckMailMergeFields(Optional ByVal pUserId As String = Nothing,
                                     Optional ByVal pAliases As String = Nothing,
                                     Optional ByVal pImageHashes As String = Nothing,
-                                    Optional pCanUseOwnSignature = Nothing,
-                                    Optional pCanUseOtherSignatures = Nothing,
-                                    Optional pCanUseImagesAndLogos = Nothing)
+                                    Optional pCanUseOwnSignature As Object = Nothing,
+                                    Optional pCanUseOtherSignatures As Object = Nothing,
+                                    Optional pCanUseImagesAndLogos As Object = Nothing)
 
         Dim dbCommand As SqlCommand = Nothing
 

@@ -137,28 +137,28 @@ Partial Public Class VendorManager
                                                     Dim key As String = String.Empty
                                                     Dim iv As String = String.Empty
                                                     Dim provider As New DRALENIA.BPDS.Security.CryptographicProvider
-                                                    Utilities.GetParts(key, iv)
+                                                    Common.Utilities.GetParts(key, iv)
                                                     strValue = provider.Encrypt(strValue, key, iv)
                                                     updateSql.Append("'" + strValue + "',")
                                                 Case ds.OnlineProfile.SecurityAnswer1Column.ColumnName
                                                     Dim key As String = String.Empty
                                                     Dim iv As String = String.Empty
                                                     Dim provider As New DRALENIA.BPDS.Security.CryptographicProvider
-                                                    Utilities.GetParts(key, iv)
+                                                    Common.Utilities.GetParts(key, iv)
                                                     strValue = provider.Encrypt(strValue, key, iv)
                                                     updateSql.Append("'" + strValue + "',")
                                                 Case ds.OnlineProfile.SecurityAnswer2Column.ColumnName
                                                     Dim key As String = String.Empty
                                                     Dim iv As String = String.Empty
                                                     Dim provider As New DRALENIA.BPDS.Security.CryptographicProvider
-                                                    Utilities.GetParts(key, iv)
+                                                    Common.Utilities.GetParts(key, iv)
                                                     strValue = provider.Encrypt(strValue, key, iv)
                                                     updateSql.Append("'" + strValue + "',")
                                                 Case ds.OnlineProfile.SecurityAnswer3Column.ColumnName
                                                     Dim key As String = String.Empty
                                                     Dim iv As String = String.Empty
                                                     Dim provider As New DRALENIA.BPDS.Security.CryptographicProvider
-                                                    Utilities.GetParts(key, iv)
+                                                    Common.Utilities.GetParts(key, iv)
                                                     strValue = provider.Encrypt(strValue, key, iv)
                                                     updateSql.Append("'" + strValue + "',")
                                                 Case ds.OnlineProfile.VendorNameColumn.ColumnName
@@ -189,28 +189,28 @@ Partial Public Class VendorManager
                                                     Dim key As String = String.Empty
                                                     Dim iv As String = String.Empty
                                                     Dim provider As New DRALENIA.BPDS.Security.CryptographicProvider
-                                                    Utilities.GetParts(key, iv)
+                                                    Common.Utilities.GetParts(key, iv)
                                                     strValue = provider.Encrypt(strValue, key, iv)
                                                     updateSql.Append(col.ColumnName + " = '" + strValue + "',")
                                                 Case ds.OnlineProfile.SecurityAnswer1Column.ColumnName
                                                     Dim key As String = String.Empty
                                                     Dim iv As String = String.Empty
                                                     Dim provider As New DRALENIA.BPDS.Security.CryptographicProvider
-                                                    Utilities.GetParts(key, iv)
+                                                    Common.Utilities.GetParts(key, iv)
                                                     strValue = provider.Encrypt(strValue, key, iv)
                                                     updateSql.Append(col.ColumnName + " = '" + strValue + "',")
                                                 Case ds.OnlineProfile.SecurityAnswer2Column.ColumnName
                                                     Dim key As String = String.Empty
                                                     Dim iv As String = String.Empty
                                                     Dim provider As New DRALENIA.BPDS.Security.CryptographicProvider
-                                                    Utilities.GetParts(key, iv)
+                                                    Common.Utilities.GetParts(key, iv)
                                                     strValue = provider.Encrypt(strValue, key, iv)
                                                     updateSql.Append(col.ColumnName + " = '" + strValue + "',")
                                                 Case ds.OnlineProfile.SecurityAnswer3Column.ColumnName
                                                     Dim key As String = String.Empty
                                                     Dim iv As String = String.Empty
                                                     Dim provider As New DRALENIA.BPDS.Security.CryptographicProvider
-                                                    Utilities.GetParts(key, iv)
+                                                    Common.Utilities.GetParts(key, iv)
                                                     strValue = provider.Encrypt(strValue, key, iv)
                                                     updateSql.Append(col.ColumnName + " = '" + strValue + "',")
                                                 Case ds.OnlineProfile.VendorNameColumn.ColumnName
@@ -304,7 +304,7 @@ Partial Public Class VendorManager
             For Each currentAbuse In abuses
                 Dim activity As New FollowupActivity
                 With activity
-                    .Type = FollowupActivityTypeEnum.ReviewOfVendorComplaintHistory
+                    .Type = FollowupActivitiesTypeEnum.AbuseNoted
                     .StartDate = startDate
                     .VendorId = currentAbuse.VendorId
                 End With
@@ -331,7 +331,7 @@ Partial Public Class VendorManager
         Try
             Dim activity As New FollowupActivity
             With activity
-                .Type = FollowupActivityTypeEnum.ReviewOfVendorComplaintHistory
+                .Type = FollowupActivitiesTypeEnum.AbuseNoted
                 .StartDate = startDate
                 .VendorId = abuse.VendorId
             End With
@@ -431,7 +431,7 @@ Partial Public Class VendorManager
             End Using
         Catch ex As Exception
             modSqlCommand.Rollback(DBHelper)
-            Utilities.Rethrow(ex)
+            Common.Utilities.Rethrow(ex)
         Finally
             modSqlCommand.Close(DBHelper)
         End Try

@@ -56,9 +56,9 @@ Partial Public Class VendorManager
                     .DistributionItemId = fdi.DistributionItemId
                     n = ds.GetElementsByTagName("FDI" & fdi.DistributionItemId.ToString)
                     If n.Count = 1 Then
-                        .Price = Decimal.Parse(n.Item(0).InnerText)
+                        .VendorPrice = Decimal.Parse(n.Item(0).InnerText)
                     Else
-                        .Price = 0D
+                        .VendorPrice = 0D
                     End If
                     .VendorId = inviteeid
                     .CurrentPrice = "Y"
@@ -223,9 +223,9 @@ Partial Public Class VendorManager
                         .DistributionItemId = fdi.DistributionItemId
                         foodView.RowFilter = "DistributionItem = " + fdi.DistributionItemId.ToString
                         If foodView.Count = 1 Then
-                            .Price = Decimal.Parse(foodView.Item(0).Item("MaxPrice"))
+                            .VendorPrice = Decimal.Parse(foodView.Item(0).Item("MaxPrice"))
                         Else
-                            .Price = 0D
+                            .VendorPrice = 0D
                         End If
                         .VendorId = inviteeid
                         .CurrentPrice = "Y"

@@ -450,7 +450,7 @@ Partial Public Class VendorManager
                     .VqsSurveyId = surveyId
                     ' The single filter built above is reused; only its value changes for each
                     ' map, so it always matches on that map's ResponseTag.
-                    searchFilters(0).Value = vqsMap.ResponseTag
+                    searchFilters.Item(0).Value = vqsMap.ResponseTag
                     '
                     ' Need the question id, not the Id value held by the vqs map object
                     '

@@ -244,7 +244,7 @@ Partial Public Class VendorManager
 
             rtn = New FollowupActivity()
             With rtn
-                .Type = ActivityType.Reinstate
+                .Type = FollowupActivitiesTypeEnum.ReinstateVendorandVendorStamp
                 .StartDate = startDate
                 .VendorId = reinstate.VendorId
             End With
@@ -322,7 +322,7 @@ Partial Public Class VendorManager
 
             rtn = New FollowupActivity
             With rtn
-                .Type = ActivityType.Waitinglist
+                .Type = FollowupActivitiesTypeEnum.WaitingList
                 .StartDate = startDate
                 .VendorId = vendorID
             End With
@@ -446,7 +446,7 @@ Partial Public Class VendorManager
                 relationships = GetFollowupRelationships(.FollowUpActivityId)
 
                 'Quick fix as soon after adding violationtypecodeid we realized we can use followupactivityid for PK of violation.
-                If .Type = ActivityType.Violation Then
+                If .Type = FollowupActivitiesTypeEnum.ViolationFound Then
                     violation = New Violation
                     violation.ViolationId = .FollowUpActivityId
                     DBHelper.Load(violation)
@@ -567,7 +567,7 @@ Partial Public Class VendorManager
             ' The business rule decides the vendor id: either the stamp number itself, or the
             ' next value of the 'VendorID' counter from the GetNextValue procedure, stored as
             ' text.
-            If LocalCache.BusinessRules.GetVendorIDAssignmentMethod = LocalCache.BusinessRules.VendorIDAssignmentMethodEnum.Stamp Then
+            If LocalCache.BusinessRules.GetVendorIDAssignmentMethod = LocalCache.BusinessRules.VendorIDAssignmentMethodEnum.UseStampNumber Then
                 vendor.VendorId = stampIssuance.StampNumber
             Else
                 newVId = 0
@@ -751,7 +751,7 @@ Partial Public Class VendorManager
             'Create event with event_typecode 46 (Terminate stamp)
             vEvent.StartDate = startDate
             vEvent.Description = eventDescription
-            vEvent.Type = ActivityType.Terminated
+            vEvent.Type = EventsTypeEnum.TerminatedStamp
             vEvent.VendorId = terminateStamp.VendorId
 
             'It is important to call VendorEventSaveWithUserFix here. In case of disqualification if we cann general eventsave

@@ -95,7 +95,7 @@ Partial Public Class VendorManager
                 Else
                     ' Applicant = default event of 1 - Moved to become a vendor 
                     .StartDate = Now
-                    .Description = Dictionary.GetListItemDescription(Dictionary.DictionaryCategoryEnum.EVENTTYPE, 1, False)
+                    .Description = Dictionary.GetListItemDescription(Dictionary.DictionaryCategoryEnum.dcEventType, 1, False)
                 End If
                 .ActionDate = Now()
                 .Type = 1
@@ -218,7 +218,7 @@ Partial Public Class VendorManager
             eventDescription = String.Empty + eventDescription
             eventDescription = eventDescription.Trim()
             If String.IsNullOrEmpty(eventDescription) Then
-                eventDescription = Dictionary.GetListItemDescription(Dictionary.DictionaryCategoryEnum.EVENTTYPE, EventTypeEnum.LETTERGENERATIONEVENT, True)
+                eventDescription = Dictionary.GetListItemDescription(Dictionary.DictionaryCategoryEnum.dcEventType, EventsTypeEnum.LetterSent, True)
             End If
 
             ' The same Nothing-safe trim is applied here. A blank letter description falls back to
@@ -235,7 +235,7 @@ Partial Public Class VendorManager
                 VendorEvent = New VendorEvent
 
                 With VendorEvent
-                    .Type = EventTypeEnum.LETTERGENERATIONEVENT
+                    .Type = EventsTypeEnum.LetterSent
                     .UserId = DBHelper.User
                     .StartDate = Today ' effective date
                     .VendorId = vendorId
@@ -256,7 +256,7 @@ Partial Public Class VendorManager
                     VendorEvent = New VendorEvent
 
                     With VendorEvent
-                        .Type = EventTypeEnum.LETTERGENERATIONEVENT
+                        .Type = EventsTypeEnum.LetterSent
                         .SubType = eventSubType
                         .UserId = DBHelper.User
                         ' Date.MinValue, which Nothing means for a Date, is treated as no date

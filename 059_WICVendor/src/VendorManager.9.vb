@@ -368,7 +368,7 @@ Partial Public Class VendorManager
                             returnedComplianceBuyCheck.FoodInstrumentId = foodInstruments(0).FoodinstrumentId
                             ' returnedOn keeps the first-use date from the last check processed.
                             ' With no checks it stays at the Date default.
-                            returnedOn = foodInstrumentSets(0).FirstUseDate
+                            returnedOn = foodInstrumentSets.Item(0).FirstUseDate
 
                             ' The first matched check fixes the food instrument set for the whole
                             ' return. Every later check must come from that same set, or it is
@@ -671,13 +671,13 @@ Partial Public Class VendorManager
                         Select Case trainingscheduledListItem.TrainingType
                             ' Each training type maps to its own follow-up activity type.
                             ' Attendance records point to that activity through TrainingId.
-                            Case CInt(WIC.Vendor.VendorManager.TrainingType.Clinic)
+                            Case CInt(TrainingTypeEnum.ttAnnualTraining)
                                 followupActivityType = 41
-                            Case CInt(WIC.Vendor.VendorManager.TrainingType.CompliancePurchase)
+                            Case CInt(TrainingTypeEnum.ttInteractiveTraining)
                                 followupActivityType = 45
-                            Case CInt(WIC.Vendor.VendorManager.TrainingType.InitialRoutine)
+                            Case CInt(TrainingTypeEnum.ttNewVendorTraining)
                                 followupActivityType = 43
-                            Case CInt(WIC.Vendor.VendorManager.TrainingType.NonComplianceTraining)
+                            Case CInt(TrainingTypeEnum.ttSpecialTraining)
                                 followupActivityType = 39
                         End Select
 

@@ -364,6 +364,28 @@ Public Class VendorReportingBase
 	Public Const TableFoodDistributionItemDescription2 As String = "DESCRIPTION2"
 	Public Const TableFoodDistributionItemFoodProductid As String = "FoodProductID"
 
+	' The same columns under the table-first names the peer group price and high risk reports use.
+	Public Const PeerGroupTblPeerGroup As String = TablePeerGroupPeerGroup
+	Public Const PeerGroupTblDescription As String = TablePeerGroupDescription
+	Public Const PeerGroupTblPercentOver As String = TablePeerGroupPercentOver
+	Public Const TableVendorID As String = TableVendorVendorID
+	Public Const TableVendorPhysicalStateCd As String = TableVendorPhysicalState
+	Public Const TableVendorPhysicalZipcd As String = TableVendorPhysicalZip
+	Public Const FoodInstTblVendorID As String = TableFoodInstrumentVendorId
+	Public Const FoodInstTblPeerGroup As String = TableFoodInstrumentPeerGroupId
+	Public Const FoodInstTblPaidAmt As String = TableFoodInstrumentPaidAmt
+	Public Const FoodInstTblPaidDate As String = TableFoodInstrumentPaidDate
+	Public Const FoodInstTblFoodInstType As String = TableFoodInstrumentFoodInstrumentType
+	Public Const FoodInstTypeTblFoodInstType As String = TABLEPEERGROUPFOODINSTTYPEPRICEFOODINSTRUMENTTYPE
+	Public Const FoodInstTypeTblPrice As String = TABLEPEERGROUPFOODINSTTYPEPRICEPRICE
+	Public Const FoodInstrumentTblPeerGroup As String = TablePeerGroupFoodItemHistoryPeergroupID
+	Public Const FoodDistributionItemTblDistributionID As String = TableFoodDistributionItemDistributionItemId
+	Public Const FoodDistributionItemTblDescription As String = TableFoodDistributionItemDescription
+	Public Const PeerGroupFoodItemHistoryTblPeerGroup As String = TablePeerGroupFoodItemHistoryPeergroupID
+	Public Const PeerGroupFoodItemHistoryTblDistributionItemID As String = TablePeerGroupFoodItemHistoryDistributionItemID
+	Public Const PeerGroupFoodItemHistoryTblChangedTimeStamp As String = TablePeerGroupFoodItemHistoryChangedTTime
+	Public Const PeerGroupFoodItemHistoryTblAveragePrice As String = TablePeerGroupFoodItemHistoryAveragePrice
+
 	''' <summary>
 	''' Holds the same table name as TableFoodInstrument.
 	''' </summary>

@@ -586,6 +586,7 @@ Public Class VendorSummary : Inherits VendorReportingBase
       Dim rptParams As New WIC.Reporting.ReportParameter
       Dim stateCode As String = String.Empty
       Dim rptData As New WIC.Reporting.ReportData
+      Dim reportParameters() As WIC.Reporting.ReportParameter
 
 
       'list the names of the parms needed for the report
@@ -593,44 +594,46 @@ Public Class VendorSummary : Inherits VendorReportingBase
       ' name and set the value
       Try
          ' Six slots, one per parameter below; adding a parameter means raising this count.
-         CreateReportParameters = Array.CreateInstance(rptParams.GetType, 6)
+         reportParameters = Array.CreateInstance(rptParams.GetType, 6)
+         ' The array is returned as it is filled below.
+         CreateReportParameters = reportParameters
 
          ' ReportHeading
-         CreateReportParameters(0) = New WIC.Reporting.ReportParameter
-         CreateReportParameters(0).Name = "RPTHEADING"
-         CreateReportParameters(0).Value = Me.mReportHeading
+         reportParameters(0) = New WIC.Reporting.ReportParameter
+         reportParameters(0).Name = "RPTHEADING"
+         reportParameters(0).Value = Me.mReportHeading
 
          ' State Code -- Use if and when spec ever changes again requiring a state code on this report.
-         CreateReportParameters(1) = New WIC.Reporting.ReportParameter
-         CreateReportParameters(1).Name = "STATECODE"
+         reportParameters(1) = New WIC.Reporting.ReportParameter
+         reportParameters(1).Name = "STATECODE"
          ' Always empty, so the report gets the name with no value.
-         CreateReportParameters(1).Value = stateCode
+         reportParameters(1).Value = stateCode
 
          ' Report Month
-         CreateReportParameters(2) = New WIC.Reporting.ReportParameter
-         CreateReportParameters(2).Name = "REPORTMONTH"
+         reportParameters(2) = New WIC.Reporting.ReportParameter
+         reportParameters(2).Name = "REPORTMONTH"
          ' Gives the year followed by a two-digit month, so a March start date yields the year
          ' followed by "03".
-         CreateReportParameters(2).Value = CStr(Year(CDate(sStartDate))) & Month(CDate(sStartDate)).ToString.PadLeft(2, "0"c)
+         reportParameters(2).Value = CStr(Year(CDate(sStartDate))) & Month(CDate(sStartDate)).ToString.PadLeft(2, "0"c)
 
          ' YTD Number Months
-         CreateReportParameters(3) = New WIC.Reporting.ReportParameter
-         CreateReportParameters(3).Name = "YTDNBRMONTHS"
+         reportParameters(3) = New WIC.Reporting.ReportParameter
+         reportParameters(3).Name = "YTDNBRMONTHS"
          ' Counts month boundaries from the fiscal year start and adds one so the start month
          ' itself counts. A fiscal start three months before sStartDate gives 4.
-         CreateReportParameters(3).Value = DateDiff(DateInterval.Month, Me.FiscalYearStartDate, CDate(sStartDate)) + 1
+         reportParameters(3).Value = DateDiff(DateInterval.Month, Me.FiscalYearStartDate, CDate(sStartDate)) + 1
 
          ' StateSummary
-         CreateReportParameters(4) = New WIC.Reporting.ReportParameter
-         CreateReportParameters(4).Name = "STATESUMMARY"
-         CreateReportParameters(4).Value = IIf(bStateSummary = True, "Y", "N")
+         reportParameters(4) = New WIC.Reporting.ReportParameter
+         reportParameters(4).Name = "STATESUMMARY"
+         reportParameters(4).Value = IIf(bStateSummary = True, "Y", "N")
 
          ' UserName
-         CreateReportParameters(5) = New WIC.Reporting.ReportParameter
+         reportParameters(5) = New WIC.Reporting.ReportParameter
          ' A missing staff member is sent as an empty string rather than Nothing.
          If Me.mStaffMember Is Nothing Then Me.mStaffMember = ""
-         CreateReportParameters(5).Name = "USERNAME"
-         CreateReportParameters(5).Value = Me.mStaffMember
+         reportParameters(5).Name = "USERNAME"
+         reportParameters(5).Value = Me.mStaffMember
 
       Catch ex As Exception
          Throw

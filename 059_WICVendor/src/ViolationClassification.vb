@@ -78,13 +78,13 @@ Public Class ViolationClassification
                             "             CreateDtTm, ModifyUserID, ModifyDtTm)" & vbCrLf & _
                             "     VALUES ('" & dr.violationClassification.Replace("'", "''") & "'," & vbCrLf & _
                             "             '" & dr.Description.Replace("'", "''") & "'," & vbCrLf & _
-                            "             " & dr.FirstOccurrenceFineAmount.ToString() & "," & vbCrLf & _
-                            "             " & dr.FirstOccurrenceDisqLength.ToString() & "," & vbCrLf & _
+                            "             " & dr.FirstOccuranceFineAmount.ToString() & "," & vbCrLf & _
+                            "             " & dr.FirstOccuranceDisqLength.ToString() & "," & vbCrLf & _
                             "             " & dr.SubsequentPeriod.ToString() & "," & vbCrLf & _
-                            "             " & dr.SecondOccurrenceFineAmount.ToString() & "," & vbCrLf & _
-                            "             " & dr.SecondOccurrenceDisqLength.ToString() & "," & vbCrLf & _
-                            "             " & dr.ThirdOccurrenceFineAmount.ToString() & "," & vbCrLf & _
-                            "             " & dr.ThirdOccurrenceDisqLength.ToString() & "," & vbCrLf & _
+                            "             " & dr.SecondOccuranceFineAmount.ToString() & "," & vbCrLf & _
+                            "             " & dr.SecondOccuranceDisqLength.ToString() & "," & vbCrLf & _
+                            "             " & dr.ThirdOccuranceFineAmount.ToString() & "," & vbCrLf & _
+                            "             " & dr.ThirdOccuranceDisqLength.ToString() & "," & vbCrLf & _
                             "             '" & mUserID.Replace("'", "''") & "'," & vbCrLf & _
                             "             GetDate()," & vbCrLf & _
                             "             NULL," & vbCrLf & _
@@ -97,13 +97,13 @@ Public Class ViolationClassification
                     ' the Modify columns record the user; the Create columns stay as inserted.
                     query = "UPDATE dbo.ViolationClassification" & vbCrLf & _
                             "SET    Description                = '" & dr.Description.Replace("'", "''") & "'," & vbCrLf & _
-                            "       FirstOccurrenceFineAmount  = " & dr.FirstOccurrenceFineAmount.ToString() & "," & vbCrLf & _
-                            "       FirstOccurrenceDisqLength  = " & dr.FirstOccurrenceDisqLength.ToString() & "," & vbCrLf & _
+                            "       FirstOccurrenceFineAmount  = " & dr.FirstOccuranceFineAmount.ToString() & "," & vbCrLf & _
+                            "       FirstOccurrenceDisqLength  = " & dr.FirstOccuranceDisqLength.ToString() & "," & vbCrLf & _
                             "       SubsequentPeriod           = " & dr.SubsequentPeriod.ToString() & "," & vbCrLf & _
-                            "       SecondOccurrenceFineAmount = " & dr.SecondOccurrenceFineAmount.ToString() & "," & vbCrLf & _
-                            "       SecondOccurrenceDisqLength = " & dr.SecondOccurrenceDisqLength.ToString() & "," & vbCrLf & _
-                            "       ThirdOccurrenceFineAmount  = " & dr.ThirdOccurrenceFineAmount.ToString() & "," & vbCrLf & _
-                            "       ThirdOccurrenceDisqLength  = " & dr.ThirdOccurrenceDisqLength.ToString() & "," & vbCrLf & _
+                            "       SecondOccurrenceFineAmount = " & dr.SecondOccuranceFineAmount.ToString() & "," & vbCrLf & _
+                            "       SecondOccurrenceDisqLength = " & dr.SecondOccuranceDisqLength.ToString() & "," & vbCrLf & _
+                            "       ThirdOccurrenceFineAmount  = " & dr.ThirdOccuranceFineAmount.ToString() & "," & vbCrLf & _
+                            "       ThirdOccurrenceDisqLength  = " & dr.ThirdOccuranceDisqLength.ToString() & "," & vbCrLf & _
                             "       ModifyUserID               = '" & mUserID.Replace("'", "''") & "'," & vbCrLf & _
                             "       ModifyDtTm                 = GetDate()" & vbCrLf & _
                             "WHERE  ViolationClassification = '" & dr.violationClassification.Replace("'", "''") & "'"

@@ -223,7 +223,7 @@ Public Class ViolationTypes
     ''' An empty collection gives a range of 0 to -1, so the loop never runs. The counter is a
     ''' Short, so Count - 1 must fit in an Int16 or CShort throws OverflowException.
     ''' </summary>
-    Default Public ReadOnly Property Item(ByVal Index As String) As ViolationType
+    Default Public Shadows ReadOnly Property Item(ByVal Index As String) As ViolationType
         Get
             Dim i As Int32 = 0
             For counter As Int16 = CShort(i) To CShort(Count - 1)

@@ -28,17 +28,17 @@ Namespace Mapping
                 .TableName = "V_TRAINING_ROSTER"
                 ' Column names are given as they stand, mixing VENDORID with AgencyId. Renaming a
                 ' property here changes what callers bind to.
-                .Add(New FieldMapping("VendorId", "VENDORID", False, "String", FieldMapping.DataType.DbString, 6))
-                .Add(New FieldMapping("AgencyId", "AgencyId", False, "String", FieldMapping.DataType.DbString, 3))
-                .Add(New FieldMapping("VendorName", "VendorName", False, "String", FieldMapping.DataType.DbString, 50))
-                .Add(New FieldMapping("PhysicalAddress1", "PHYSICALADDRESS1", False, "String", FieldMapping.DataType.DbString, 50))
-                .Add(New FieldMapping("PhysicalAddress2", "PHYSICALADDRESS2", False, "String", FieldMapping.DataType.DbString, 50))
-                .Add(New FieldMapping("PhysicalCity", "PHYSICALCITY", False, "String", FieldMapping.DataType.DbString, 30))
-                .Add(New FieldMapping("PhysicalZipCode", "PHYSICALZIPCODE", False, "String", FieldMapping.DataType.DbString, 9))
-                .Add(New FieldMapping("AgencyName", "AgencyName", False, "String", FieldMapping.DataType.DbString, 50))
-                .Add(New FieldMapping("StateCode", "StateCode", False, "String", FieldMapping.DataType.DbString, 2))
-                .Add(New FieldMapping("ServiceSiteId", "ServiceSiteId", False, "String", FieldMapping.DataType.DbString, 3))
-                .Add(New FieldMapping("ServiceSiteName", "ServiceSiteName", False, "String", FieldMapping.DataType.DbString, 50))
+                .Add(New FieldMapping("VendorId", "VENDORID", False, "String", DataType.DbString, 6))
+                .Add(New FieldMapping("AgencyId", "AgencyId", False, "String", DataType.DbString, 3))
+                .Add(New FieldMapping("VendorName", "VendorName", False, "String", DataType.DbString, 50))
+                .Add(New FieldMapping("PhysicalAddress1", "PHYSICALADDRESS1", False, "String", DataType.DbString, 50))
+                .Add(New FieldMapping("PhysicalAddress2", "PHYSICALADDRESS2", False, "String", DataType.DbString, 50))
+                .Add(New FieldMapping("PhysicalCity", "PHYSICALCITY", False, "String", DataType.DbString, 30))
+                .Add(New FieldMapping("PhysicalZipCode", "PHYSICALZIPCODE", False, "String", DataType.DbString, 9))
+                .Add(New FieldMapping("AgencyName", "AgencyName", False, "String", DataType.DbString, 50))
+                .Add(New FieldMapping("StateCode", "StateCode", False, "String", DataType.DbString, 2))
+                .Add(New FieldMapping("ServiceSiteId", "ServiceSiteId", False, "String", DataType.DbString, 3))
+                .Add(New FieldMapping("ServiceSiteName", "ServiceSiteName", False, "String", DataType.DbString, 50))
             End With
 
             Return map
@@ -57,17 +57,17 @@ Namespace Mapping
             Dim map As New FieldMappings
             With map
                 .TableName = "V_TRAINING_ROSTER_FOR_SS"
-                .Add(New FieldMapping("VendorId", "VENDORID", False, "String", FieldMapping.DataType.DbString, 6))
-                .Add(New FieldMapping("AgencyId", "AgencyId", False, "String", FieldMapping.DataType.DbString, 3))
-                .Add(New FieldMapping("VendorName", "VendorName", False, "String", FieldMapping.DataType.DbString, 50))
-                .Add(New FieldMapping("PhysicalAddress1", "PHYSICALADDRESS1", False, "String", FieldMapping.DataType.DbString, 50))
-                .Add(New FieldMapping("PhysicalAddress2", "PHYSICALADDRESS2", False, "String", FieldMapping.DataType.DbString, 50))
-                .Add(New FieldMapping("PhysicalCity", "PHYSICALCITY", False, "String", FieldMapping.DataType.DbString, 30))
-                .Add(New FieldMapping("PhysicalZipCode", "PHYSICALZIPCODE", False, "String", FieldMapping.DataType.DbString, 9))
-                .Add(New FieldMapping("AgencyName", "AgencyName", False, "String", FieldMapping.DataType.DbString, 50))
-                .Add(New FieldMapping("StateCode", "StateCode", False, "String", FieldMapping.DataType.DbString, 2))
-                .Add(New FieldMapping("ServiceSiteId", "ServiceSiteId", False, "String", FieldMapping.DataType.DbString, 3))
-                .Add(New FieldMapping("ServiceSiteName", "ServiceSiteName", False, "String", FieldMapping.DataType.DbString, 50))
+                .Add(New FieldMapping("VendorId", "VENDORID", False, "String", DataType.DbString, 6))
+                .Add(New FieldMapping("AgencyId", "AgencyId", False, "String", DataType.DbString, 3))
+                .Add(New FieldMapping("VendorName", "VendorName", False, "String", DataType.DbString, 50))
+                .Add(New FieldMapping("PhysicalAddress1", "PHYSICALADDRESS1", False, "String", DataType.DbString, 50))
+                .Add(New FieldMapping("PhysicalAddress2", "PHYSICALADDRESS2", False, "String", DataType.DbString, 50))
+                .Add(New FieldMapping("PhysicalCity", "PHYSICALCITY", False, "String", DataType.DbString, 30))
+                .Add(New FieldMapping("PhysicalZipCode", "PHYSICALZIPCODE", False, "String", DataType.DbString, 9))
+                .Add(New FieldMapping("AgencyName", "AgencyName", False, "String", DataType.DbString, 50))
+                .Add(New FieldMapping("StateCode", "StateCode", False, "String", DataType.DbString, 2))
+                .Add(New FieldMapping("ServiceSiteId", "ServiceSiteId", False, "String", DataType.DbString, 3))
+                .Add(New FieldMapping("ServiceSiteName", "ServiceSiteName", False, "String", DataType.DbString, 50))
             End With
 
             Return map

@@ -24,12 +24,12 @@ Namespace Mapping
                 ' TableName lists two tables separated by a comma, so it is not a single table
                 ' name. Caption sits beside the response fields in the same map.
                 .TableName = "APPOTHERQUESTIONRESPONSE, VQSQUESTION"
-                .Add(New FieldMapping("FollowUpActivityId", "FOLLOWUPACTIVITYID", True, "Int32", FieldMapping.DataType.DbInt))
-                .Add(New FieldMapping("VendorId", "VENDORID", False, "String", FieldMapping.DataType.DbString, 6))
+                .Add(New FieldMapping("FollowUpActivityId", "FOLLOWUPACTIVITYID", True, "Int32", DataType.DbInt))
+                .Add(New FieldMapping("VendorId", "VENDORID", False, "String", DataType.DbString, 6))
                 ' The property VqsQuestionId reads the VQSOTHERQUESTIONID column.
-                .Add(New FieldMapping("VqsQuestionId", "VQSOTHERQUESTIONID", False, "Int32", FieldMapping.DataType.DbInt))
-                .Add(New FieldMapping("Response", "RESPONSE", False, "String", FieldMapping.DataType.DbString, 4000))
-                .Add(New FieldMapping("Caption", "CAPTION", False, "String", FieldMapping.DataType.DbString, 100))
+                .Add(New FieldMapping("VqsQuestionId", "VQSOTHERQUESTIONID", False, "Int32", DataType.DbInt))
+                .Add(New FieldMapping("Response", "RESPONSE", False, "String", DataType.DbString, 4000))
+                .Add(New FieldMapping("Caption", "CAPTION", False, "String", DataType.DbString, 100))
             End With
 
             Return map

@@ -22,21 +22,21 @@ Namespace Mapping
 				.TableName = "VENDORCIVILMONEYPENALTY"
 				' CMPID is flagged True and tagged StoreProcedure, whereas InvAuditInvoiceMapping
 				' tags its id Identity instead.
-				.Add(New FieldMapping("CMPID", "CIVILMONEYPENALTYID", True, "Int32", FieldMapping.DataType.DbInt, 0, FieldMapping.FieldTypeEnum.StoreProcedure))
-				.Add(New FieldMapping("VendorId", "VENDORID", False, "String", FieldMapping.DataType.DbString, 6))
+				.Add(New FieldMapping("CMPID", "CIVILMONEYPENALTYID", True, "Int32", DataType.DbInt, 0, FieldMapping.FieldTypeEnum.StoreProcedure))
+				.Add(New FieldMapping("VendorId", "VENDORID", False, "String", DataType.DbString, 6))
 				' DisqDays and DAYSDQ match CivilMoneyPenaltyListItemMapping, so the list view and
 				' this table share property names for the same data.
-				.Add(New FieldMapping("DisqDays", "DAYSDQ", False, "Int32", FieldMapping.DataType.DbInt, 0))
-				.Add(New FieldMapping("PenaltyDate", "PENALTYDATE", False, "Date", FieldMapping.DataType.DbDate, 0))
-				.Add(New FieldMapping("PenaltyAssessed", "PENALTYASSESSED", False, "Decimal", FieldMapping.DataType.DbInt, 0))
-				.Add(New FieldMapping("StaffMember", "STAFFMEMBER", False, "String", FieldMapping.DataType.DbString, 20))
+				.Add(New FieldMapping("DisqDays", "DAYSDQ", False, "Int32", DataType.DbInt, 0))
+				.Add(New FieldMapping("PenaltyDate", "PENALTYDATE", False, "Date", DataType.DbDate, 0))
+				.Add(New FieldMapping("PenaltyAssessed", "PENALTYASSESSED", False, "Decimal", DataType.DbInt, 0))
+				.Add(New FieldMapping("StaffMember", "STAFFMEMBER", False, "String", DataType.DbString, 20))
 				' The audit fields use the property names CreateDttm and ModifyDttm, whereas
 				' AppealMapping and ApplicantMapping use CreateDate and ModifyDate for the same
 				' columns.
-				.Add(New FieldMapping("CreateUserId", "CREATEUSERID", False, "String", FieldMapping.DataType.DbString, 20, FieldMapping.FieldTypeEnum.CreateUser))
-				.Add(New FieldMapping("CreateDttm", "CREATEDTTM", False, "Date", FieldMapping.DataType.DbDate, 0, FieldMapping.FieldTypeEnum.CreateTimeStamp))
-				.Add(New FieldMapping("ModifyUserId", "MODIFYUSERID", False, "String", FieldMapping.DataType.DbString, 20, FieldMapping.FieldTypeEnum.ModifyUser))
-				.Add(New FieldMapping("ModifyDttm", "MODIFYDTTM", False, "Date", FieldMapping.DataType.DbDate, 0, FieldMapping.FieldTypeEnum.ModifyTimeStamp))
+				.Add(New FieldMapping("CreateUserId", "CREATEUSERID", False, "String", DataType.DbString, 20, FieldMapping.FieldTypeEnum.CreateUser))
+				.Add(New FieldMapping("CreateDttm", "CREATEDTTM", False, "Date", DataType.DbDate, 0, FieldMapping.FieldTypeEnum.CreateTimeStamp))
+				.Add(New FieldMapping("ModifyUserId", "MODIFYUSERID", False, "String", DataType.DbString, 20, FieldMapping.FieldTypeEnum.ModifyUser))
+				.Add(New FieldMapping("ModifyDttm", "MODIFYDTTM", False, "Date", DataType.DbDate, 0, FieldMapping.FieldTypeEnum.ModifyTimeStamp))
 			End With
 
 			Return map

@@ -45,12 +45,12 @@ Namespace Mapping
 				' changing the string that points to it.
 				.Add(New DRALENIA.BPDS.DataAccess.FieldMapping("UpdateRecordCode", "UPDATERECORD", False, "String", DRALENIA.BPDS.DataAccess.DataType.DbChar, 1))
 				.Add(New DRALENIA.BPDS.DataAccess.FieldMapping("CreateUserId", "CREATEUSERID", False, "String", DRALENIA.BPDS.DataAccess.DataType.DbChar, 20, DRALENIA.BPDS.DataAccess.FieldMapping.FieldTypeEnum.DoNotCompare))
-				.Add(New DRALENIA.BPDS.DataAccess.FieldMapping("CreateDate", "CREATEDTTM", False, "Date", DRALENIA.BPDS.DataAccess.DataType.DbDate, 0, DRALENIA.BPDS.DataAccess.FieldMapping.FieldTypeEnum.Create))
+				.Add(New DRALENIA.BPDS.DataAccess.FieldMapping("CreateDate", "CREATEDTTM", False, "Date", DRALENIA.BPDS.DataAccess.DataType.DbDate, 0, DRALENIA.BPDS.DataAccess.FieldMapping.FieldTypeEnum.CreateDate))
 				.Add(New DRALENIA.BPDS.DataAccess.FieldMapping("ModifyUserId", "MODIFYUSERID", False, "String", DRALENIA.BPDS.DataAccess.DataType.DbChar, 20, DRALENIA.BPDS.DataAccess.FieldMapping.FieldTypeEnum.Modify))
 				.Add(New DRALENIA.BPDS.DataAccess.FieldMapping("ModifyDate", "MODIFYDTTM", False, "Date", DRALENIA.BPDS.DataAccess.DataType.DbDate, 0, DRALENIA.BPDS.DataAccess.FieldMapping.FieldTypeEnum.ModifyDate))
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("EmailAddress", "EMAILADDRESS", False, "String", DRALENIA.BPDS.DataAccess.DataType.DbChar, 100))
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("FaxNumber", "FAXNBR", False, "String", DRALENIA.BPDS.DataAccess.DataType.DbChar, 10))
-				order.Add("Name")
+				order.Add("Name", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
 				.OrderBy = order
 			End With
 			Return mappings

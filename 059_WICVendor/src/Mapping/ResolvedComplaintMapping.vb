@@ -19,7 +19,7 @@ Namespace Mapping
                 .Add(New FieldMapping("ResolvedDate", "RESOLVEDDATE", False, "Date", DataType.DateTime, 0))
                 ' ModifyDate is listed before the other audit fields but keeps its Update marker,
                 ' as in the other mappings.
-                .Add(New FieldMapping("ModifyDate", "MODIFYDTTM", False, "Date", DataType.DateTime, 0, FieldMapping.FieldTypeEnum.Update))
+                .Add(New FieldMapping("ModifyDate", "MODIFYDTTM", False, "Date", DataType.DateTime, 0, FieldMapping.FieldTypeEnum.ModifyDate))
                 .Add(New FieldMapping("UpdateRecord", "UPDATERECORD", False, "String", DataType.String, 1))
                 .Add(New FieldMapping("CreateUserId", "CREATEUSERID", False, "String", DataType.String, 20, FieldMapping.FieldTypeEnum.Create))
                 .Add(New FieldMapping("CreateDate", "CREATEDTTM", False, "Date", DataType.DateTime, 0, FieldMapping.FieldTypeEnum.CreateDate))

@@ -29,7 +29,7 @@ Public Class VendorMapping
 
         ' Only the Assigned method leaves VendorId to the caller. Any other value, including one
         ' added later, has the stored procedure generate the id.
-        If GetVendorIDAssignmentMethod() = VendorIDAssignmentMethodEnum.Assigned Then createVendorId = False Else createVendorId = True
+        If GetVendorIDAssignmentMethod() = VendorIDAssignmentMethodEnum.UseStampNumber Then createVendorId = False Else createVendorId = True
 
         If createVendorId Then
             With vg

@@ -93,6 +93,14 @@ Public Enum InvokedFromTypeEnum
     RPTDAG = EndOfMonthProcess
     RtoMnthEnd = EndOfMonthProcess
     Reports = EndOfMonthProcess
+    Scheduler = EndOfMonthProcess
+    Batch = EndOfMonthProcess
+    HighRiskBatch = EndOfMonthProcess
+    Cycle = EndOfMonthProcess
+    MonthEndReports = EndOfMonthProcess
+    VISIT = EndOfMonthProcess
+    DataManagementView = EndOfMonthProcess
+    Vendor = EndOfMonthProcess
 End Enum
 
 Public Enum SQLDBTypeEnum

@@ -79,9 +79,10 @@ Namespace WIC.Common
         End Function
 
         ''' <summary>
-        ''' A readable age for a WIC status, with the age in the unit of that status's age categories first:
-        ''' from the last menstrual period (fromLmp) the weeks of gestation ("20 Weeks Gestation"), for infants and
-        ''' children the whole months ("14 Months"), for women the whole years ("24 Years"). An asOfDate before the
+        ''' A readable age for a WIC status, with the age in the unit of that status's age categories first (as
+        ''' ParticipantUtils.GetAgeCategory measures them): from the last menstrual period (fromLmp) the weeks of
+        ''' gestation ("20 Weeks Gestation"), for infants the whole months ("7 Months"), for children and women the
+        ''' whole years ("3 Years"). An asOfDate before the
         ''' start date (such as 1/1/1900) means today. The last two flags are passed False by every caller and
         ''' change nothing.
         ''' </summary>
@@ -92,7 +93,7 @@ Namespace WIC.Common
                 Return CStr(CInt(Math.Floor((asOfDate.Date - startDate.Date).TotalDays / 7))) & " Weeks Gestation"
             End If
             Select Case wicStatusCode
-                Case Enums.WicStatusCode.Infant, Enums.WicStatusCode.Child
+                Case Enums.WicStatusCode.Infant
                     Return CStr(MonthDiff(startDate.Date, asOfDate.Date)) & " Months"
                 Case Else
                     Return CStr(GetAgeInYears(startDate, asOfDate)) & " Years"

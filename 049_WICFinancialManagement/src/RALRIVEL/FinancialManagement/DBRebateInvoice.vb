@@ -4,7 +4,7 @@ Imports RALRIVEL.Common
 Imports RALRIVEL.Common.Utilities
 
 
-Namespace Global.RALRIVEL.FinancialManagement
+Namespace Global.WIC.FinancialManagement
 ''' <summary>
 ''' One REBATEINVOICE row is held in the properties below. Most queries take their filter from these
 ''' properties, so set SupplierID, InvoiceID, RedeemedYr or RedeemedMo before calling. List loads

@@ -5,7 +5,7 @@ Imports DRALENIA.BPDS.Security
 Imports DRALENIA.BPDS.DataAccess
 Imports RALRIVEL.Common
 
-Namespace Global.RALRIVEL.Vendor
+Namespace Global.WIC.Vendor
   Partial Public Class VendorManager
     Inherits BusinessManagerBase
 

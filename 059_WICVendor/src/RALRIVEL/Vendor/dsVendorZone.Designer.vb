@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports WIC.Vendor
-Namespace Global.RALRIVEL.Vendor
+Namespace Global.WIC.Vendor
 '''<summary>
 '''Represents a strongly typed in-memory cache of data.
 '''</summary>
