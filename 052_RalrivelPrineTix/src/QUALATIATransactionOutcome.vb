@@ -72,4 +72,28 @@ Public Class QUALATIATransactionOutcome
         End If
     End Sub
 
+    ''' <summary>
+    ''' Fills ErrorCodes from the reference dictionary's JPMTRANSCODE category, whose id is the four-digit
+    ''' transaction type followed by the error code ("0000" for codes common to every transaction).
+    ''' </summary>
+    Public Sub LoadErrorCodes()
+        Dim command As New SqlClient.SqlCommand("SELECT EXTERNALID, DESCRIPTION FROM dbo.REFERENCEDICTIONARY WHERE CATEGORY = @Category", DirectCast(DBHelper.DatabaseConnection, SqlClient.SqlConnection), DirectCast(DBHelper.Transaction, SqlClient.SqlTransaction))
+        command.Parameters.AddWithValue("@Category", "JPMTRANSCODE")
+        Try
+            ds.ErrorCodes.Clear()
+            Using reader As SqlClient.SqlDataReader = command.ExecuteReader()
+                While reader.Read()
+                    Dim id As String = CStr(reader(0)).Trim
+                    If id.Length > 4 AndAlso ds.ErrorCodes.FindByTransactionTypeErrorCode(id.Substring(0, 4), id.Substring(4)) Is Nothing Then
+                        ds.ErrorCodes.AddErrorCodesRow(id.Substring(0, 4), id.Substring(4), If(reader.IsDBNull(1), "", CStr(reader(1))))
+                    End If
+                End While
+            End Using
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Sub
+
 End Class

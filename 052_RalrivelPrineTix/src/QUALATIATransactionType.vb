@@ -81,4 +81,28 @@ Public Class QUALATIATransactionType
         Return retVal
     End Function
 
+    ''' <summary>
+    ''' Fills TransactionTypes from the reference dictionary's JPM transaction type categories, keyed by the id
+    ''' followed by the category (e.g. "3100JPMTRANSACTIONTYPE").
+    ''' </summary>
+    Public Sub LoadTransactionTypes()
+        Dim command As New SqlClient.SqlCommand("SELECT EXTERNALID, CATEGORY, DESCRIPTION FROM dbo.REFERENCEDICTIONARY WHERE CATEGORY IN (@TransactionType, @BatchTransactionType)", DirectCast(DBHelper.DatabaseConnection, SqlClient.SqlConnection), DirectCast(DBHelper.Transaction, SqlClient.SqlTransaction))
+        command.Parameters.AddWithValue("@TransactionType", "JPMTRANSACTIONTYPE")
+        command.Parameters.AddWithValue("@BatchTransactionType", "JPMBATCHTRANSTYPE")
+        Try
+            ds.TransactionTypes.Clear()
+            Using reader As SqlClient.SqlDataReader = command.ExecuteReader()
+                While reader.Read()
+                    Dim id As String = CStr(reader(0)).Trim
+                    Dim category As String = CStr(reader(1)).Trim
+                    ds.TransactionTypes.AddTransactionTypesRow(id & category, id, category, If(reader.IsDBNull(2), "", CStr(reader(2))))
+                End While
+            End Using
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Sub
+
 End Class

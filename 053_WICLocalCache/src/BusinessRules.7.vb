@@ -306,6 +306,9 @@ Partial Public Class BusinessRules
         ivfYearlyIncomeFrequency = 1
         ivfMonthlyIncomeFrequency = 12
         ivfWeeklyIncomeFrequency = 52
+        YEARLY = ivfYearlyIncomeFrequency
+        MONTHLY = ivfMonthlyIncomeFrequency
+        WEEKLY = ivfWeeklyIncomeFrequency
     End Enum
 
     Public Enum OnSiteDisplayModeEnum As Integer

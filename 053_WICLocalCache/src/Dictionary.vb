@@ -459,7 +459,13 @@ Public Class Dictionary
         dcProrationRule = 173
         dcMeasurementSource = 174
         dcAplType = 175
-    UnitOfMeasure = dcUnitOfMeasure
+        UnitOfMeasure = dcUnitOfMeasure
+        EBTPANNumberStatus = dcEBTStatus
+        csNoteSubjects = dcNoteSubject
+        csHealthNoteTypes = dcNoteType
+        csApplicationArea = dcApplicationAreaCode
+        BloodWorkExcp = dcReasonBloodworkNotCollected
+        WICStatus = dcStatus
     End Enum
 
     Private Shared m_ReferenceDictionary As DataView

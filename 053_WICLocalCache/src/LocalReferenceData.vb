@@ -259,6 +259,13 @@ Public Class LocalReferenceData
         AgeCategories = AgeCategory
         BaseFoodCategories = BaseFoodCategory
         FoodItems = FoodItem
+        WicStatuses = WicStatus
+        ReferenceDictionaryItem = ReferenceDictionary
+        DictionaryItem = ReferenceDictionary
+        PrenatalWeightGainList = PrenatalWeightGain
+        LengthWeightAges = LengthWeightAge
+        LegalMunicipalities = LegalMunicipality
+        IntrauterineWeights = IntrauterineWeight
     End Enum
 
     Private mDataPath As String

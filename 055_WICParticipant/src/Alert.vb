@@ -218,17 +218,17 @@ Public Class Alert
         Try
             ' Resource 10032 is a message template; its "{Control Label}" placeholder is replaced
             ' with the field name.
-            If Me.MessageText = "" Then BrokenRules.Add(Rule.LevelTypeEnum.Save, _
+            If Me.MessageText = "" Then BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Save, _
                 resourceMgr.GetString(10032).Replace("{Control Label}", "Alert Text"), "", "AlertText")
             ' DateDiff is negative only for a date before today, so yesterday (-1) blocks the save
             ' and today (0) is allowed.
             If DateDiff(DateInterval.Day, Date.Today, ActiveDate) < 0 Then _
-                BrokenRules.Add(Rule.LevelTypeEnum.Save, resourceMgr.GetString(10034), "", "ActiveDate")
+                BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Save, resourceMgr.GetString(10034), "", "ActiveDate")
 
         Catch ex As Exception
             ' Any exception raised while checking is recorded as a save-level broken rule instead
             ' of propagating to the caller.
-            BrokenRules.Add(Rule.LevelTypeEnum.Save, ex.Message, "", "")
+            BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Save, ex.Message, "", "")
         Finally
             resourceMgr = Nothing
         End Try

@@ -107,13 +107,13 @@ Public Class BreastfeedingHistory
                 ' once. In that case the history row and each stop reason commit separately, and a
                 ' later failure does not undo the earlier inserts.
                 If DBHelper.inTransaction Then
-                    cmd.Transaction = DBHelper.Transaction
+                    cmd.Transaction = CType(DBHelper.Transaction, SqlTransaction)
 
-                    ExecuteNonQuery(cmd, DBHelper.DatabaseConnection)
+                    ExecuteNonQuery(cmd, CType(DBHelper.DatabaseConnection, SqlConnection))
                 Else
-                    cmd.Transaction = DBHelper.BeginTrans()
+                    cmd.Transaction = CType(DBHelper.BeginTrans(), SqlTransaction)
 
-                    ExecuteNonQuery(cmd, DBHelper.DatabaseConnection)
+                    ExecuteNonQuery(cmd, CType(DBHelper.DatabaseConnection, SqlConnection))
 
                     DBHelper.CommitTrans()
                 End If
@@ -137,13 +137,13 @@ Public Class BreastfeedingHistory
                     End If
 
                     If DBHelper.inTransaction Then
-                        cmd.Transaction = DBHelper.Transaction
+                        cmd.Transaction = CType(DBHelper.Transaction, SqlTransaction)
 
-                        ExecuteNonQuery(cmd, DBHelper.DatabaseConnection)
+                        ExecuteNonQuery(cmd, CType(DBHelper.DatabaseConnection, SqlConnection))
                     Else
-                        cmd.Transaction = DBHelper.BeginTrans()
+                        cmd.Transaction = CType(DBHelper.BeginTrans(), SqlTransaction)
 
-                        ExecuteNonQuery(cmd, DBHelper.DatabaseConnection)
+                        ExecuteNonQuery(cmd, CType(DBHelper.DatabaseConnection, SqlConnection))
 
                         DBHelper.CommitTrans()
                     End If

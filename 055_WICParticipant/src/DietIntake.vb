@@ -520,11 +520,11 @@ Public Class DietIntakeContact
     ''' <summary>
     ''' Stores the collection reference it is given. Nothing in this class fills it.
     ''' </summary>
-    Public Property DietIntakeContactResponses() As Participant.DietIntakeContactResponses
+    Public Property DietIntakeContactResponses() As WIC.Participant.DietIntakeContactResponses
         Get
             Return mDietIntakeContactResponses
         End Get
-        Set(value As Participant.DietIntakeContactResponses)
+        Set(value As WIC.Participant.DietIntakeContactResponses)
             mDietIntakeContactResponses = value
         End Set
     End Property

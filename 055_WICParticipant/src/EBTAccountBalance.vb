@@ -586,9 +586,9 @@ Public Class EBTAccountBalance
 
                 cqRemaining.IssuanceNumber = accountEntry.ISSUANCE_NUMBER
                 cqRemaining.CatSubcat = accountEntry.CAT_SUBCAT
-                cqRemaining.AvailQuantity = ConvertPackedDecimalToDouble(accountEntry.AVAIL_QUANTITY, "999v99")
-                cqRemaining.MA_HoldQuantity = ConvertPackedDecimalToDouble(accountEntry.MA_HOLD_QUANTITY, "999v99")
-                cqRemaining.ACT_HoldQuantity = ConvertPackedDecimalToDouble(accountEntry.ACT_HOLD_QUANTITY, "999v99")
+                cqRemaining.AvailQuantity = Common.Utilities.ConvertPackedDecimalToDouble(accountEntry.AVAIL_QUANTITY, "999v99")
+                cqRemaining.MA_HoldQuantity = Common.Utilities.ConvertPackedDecimalToDouble(accountEntry.MA_HOLD_QUANTITY, "999v99")
+                cqRemaining.ACT_HoldQuantity = Common.Utilities.ConvertPackedDecimalToDouble(accountEntry.ACT_HOLD_QUANTITY, "999v99")
                 cqRemaining.PendingInd = accountEntry.PENDING_IND
 
                 ds.CurrentRemainingBenefits.AddCurrentRemainingBenefitsRow(cqRemaining)
@@ -598,9 +598,9 @@ Public Class EBTAccountBalance
 
                 fqRemaining.IssuanceNumber = accountEntry.ISSUANCE_NUMBER
                 fqRemaining.CatSubcat = accountEntry.CAT_SUBCAT
-                fqRemaining.AvailQuantity = ConvertPackedDecimalToDouble(accountEntry.AVAIL_QUANTITY, "999v99")
-                fqRemaining.MA_HoldQuantity = ConvertPackedDecimalToDouble(accountEntry.MA_HOLD_QUANTITY, "999v99")
-                fqRemaining.ACT_HoldQuantity = ConvertPackedDecimalToDouble(accountEntry.ACT_HOLD_QUANTITY, "999v99")
+                fqRemaining.AvailQuantity = Common.Utilities.ConvertPackedDecimalToDouble(accountEntry.AVAIL_QUANTITY, "999v99")
+                fqRemaining.MA_HoldQuantity = Common.Utilities.ConvertPackedDecimalToDouble(accountEntry.MA_HOLD_QUANTITY, "999v99")
+                fqRemaining.ACT_HoldQuantity = Common.Utilities.ConvertPackedDecimalToDouble(accountEntry.ACT_HOLD_QUANTITY, "999v99")
                 fqRemaining.PendingInd = accountEntry.PENDING_IND
 
                 ds.FutureRemainingBenefits.AddFutureRemainingBenefitsRow(fqRemaining)

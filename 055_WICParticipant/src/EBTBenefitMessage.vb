@@ -238,7 +238,7 @@ Public Class EBTBenefitMessage
         Dim mDBUser As String
 
         Try
-            mDBUser = User
+            mDBUser = DBHelper.User
             If mDBUser.Trim.Length = 0 Then mDBUser = "BATCHUSER"
 
             For Each RowFIID As dsEBTBenefitMessage.FIID_ItemsRow In ds.FIID_Items.Rows
@@ -274,12 +274,12 @@ Public Class EBTBenefitMessage
                 mSQL.Append(SqlText(RowFIID.FoodSetId))
                 mSQL.Append("')" & vbCrLf)
 
-                rowcount = CStr(ExecuteScalar(mSQL.ToString))
+                rowcount = CStr(DBHelper.ExecuteScalar(mSQL.ToString))
 
             Next
         Finally
-            If Not inTransaction AndAlso DatabaseConnection.State = ConnectionState.Open Then
-                DatabaseConnection.Close()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
             End If
         End Try
 
@@ -291,7 +291,7 @@ Public Class EBTBenefitMessage
         Dim mDBUser As String
 
         Try
-            mDBUser = User
+            mDBUser = DBHelper.User
             If mDBUser.Trim.Length = 0 Then mDBUser = "BATCHUSER"
 
             For Each RowFIID As dsEBTBenefitMessage.FIID_ItemsRow In ds.FIID_Items.Rows
@@ -340,12 +340,12 @@ Public Class EBTBenefitMessage
                 mSQL.Append(SqlText(RowFIID.HouseholdId))
                 mSQL.Append("')" & vbCrLf)
 
-                rowcount = CStr(ExecuteScalar(mSQL.ToString))
+                rowcount = CStr(DBHelper.ExecuteScalar(mSQL.ToString))
 
             Next
         Finally
-            If Not inTransaction AndAlso DatabaseConnection.State = ConnectionState.Open Then
-                DatabaseConnection.Close()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
             End If
         End Try
 
@@ -379,11 +379,11 @@ Public Class EBTBenefitMessage
             SqlText(mUserID) & "', " & _
             "GetDate())"
 
-            ExecuteNonQuery(sql)
+            DBHelper.ExecuteNonQuery(sql)
 
         Finally
-            If Not inTransaction AndAlso DatabaseConnection.State = ConnectionState.Open Then
-                DatabaseConnection.Close()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
             End If
         End Try
 
@@ -409,8 +409,8 @@ Public Class EBTBenefitMessage
             GetSerializedQUALATIABenefitMessageMessage = benefitMessageRequest.GetMessageText()
 
         Finally
-            If Not inTransaction AndAlso DatabaseConnection.State = ConnectionState.Open Then
-                DatabaseConnection.Close()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
             End If
         End Try
 

@@ -19,7 +19,7 @@ Public Class EBTCardSignature
         Dim rowcount As String = String.Empty
 
         Try
-            Dim mDBUser As String = User
+            Dim mDBUser As String = DBHelper.User
             If mDBUser.Trim.Length = 0 Then mDBUser = "BATCHUSER"
 
             mSQL.Append("INSERT INTO dbo.EBTCardSignature(SignatureID, " & vbCrLf)
@@ -41,12 +41,12 @@ Public Class EBTCardSignature
             mSQL.Replace("{Signature}", SqlText(signature))
             mSQL.Replace("{UserID}", SqlText(mDBUser))
 
-            rowcount = CStr(ExecuteScalar(mSQL.ToString))
+            rowcount = CStr(DBHelper.ExecuteScalar(mSQL.ToString))
 
             Return rowcount
         Finally
-            If Not inTransaction AndAlso DatabaseConnection.State = ConnectionState.Open Then
-                DatabaseConnection.Close()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
             End If
         End Try
 
@@ -67,12 +67,12 @@ Public Class EBTCardSignature
             mSQL.Replace("{PAN}", SqlText(PAN.Replace(" ", "")))
             mSQL.Replace("{CreateDate}", SqlText(createDate))
 
-            rowcount = CStr(ExecuteScalar(mSQL.ToString))
+            rowcount = CStr(DBHelper.ExecuteScalar(mSQL.ToString))
 
             Return rowcount
         Finally
-            If Not inTransaction AndAlso DatabaseConnection.State = ConnectionState.Open Then
-                DatabaseConnection.Close()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
             End If
         End Try
 

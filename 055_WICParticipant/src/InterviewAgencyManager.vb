@@ -44,7 +44,7 @@ Public Class InterviewAgencyManager
                 command.Parameters.Add("@ModifyUserID", SqlDbType.VarChar).Value = WIC.Common.Utilities.GetModifyUserID()
                 command.Parameters.Add("@newvalue", SqlDbType.Int).Value = DBNull.Value
                 ' The output starts as DBNull and is read only after the procedure has run.
-                command.Parameters("@newvalue").Direction = ParameterDirection.Output
+                command.Parameters("@newvalue").Direction = System.Data.ParameterDirection.Output
 
                 ' When the caller already holds a transaction, the command joins it and the caller
                 ' decides when to commit. Otherwise a transaction is opened and committed here, so

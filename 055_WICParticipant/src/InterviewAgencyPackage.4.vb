@@ -69,7 +69,7 @@ Partial Public Class InterviewAgencyPackage
           AndAlso lAgencies.Count > 0 Then
             ' pInterviewAgencyIDs is handed to FilterCollection as a single string with IsInList.
             ' Its list format is whatever FilterCollection expects.
-            lAgencies = CType(Utilities.FilterCollection(lAgencies, Utilities.GetPropertyName(Function() lAgencies(0).InterviewAgencyID), _
+            lAgencies = CType(Common.Utilities.FilterCollection(lAgencies, Common.Utilities.GetPropertyName(Function() lAgencies(0).InterviewAgencyID), _
                                                         OperatorType.IsInList, pInterviewAgencyIDs), InterviewAgencys)
         End If
 
@@ -77,35 +77,35 @@ Partial Public Class InterviewAgencyPackage
         If (Not String.IsNullOrEmpty(pInterviewIDs)) _
                     AndAlso (lAgencies IsNot Nothing) _
                     AndAlso lAgencies.Count > 0 Then
-            lAgencies = CType(Utilities.FilterCollection(lAgencies, Utilities.GetPropertyName(Function() lAgencies(0).InterviewID), _
+            lAgencies = CType(Common.Utilities.FilterCollection(lAgencies, Common.Utilities.GetPropertyName(Function() lAgencies(0).InterviewID), _
                                                         OperatorType.IsInList, pInterviewIDs), InterviewAgencys)
         End If
 
         If (Not String.IsNullOrEmpty(pAgencyIDs)) _
                     AndAlso (lAgencies IsNot Nothing) _
                     AndAlso lAgencies.Count > 0 Then
-            lAgencies = CType(Utilities.FilterCollection(lAgencies, Utilities.GetPropertyName(Function() lAgencies(0).AgencyID), _
+            lAgencies = CType(Common.Utilities.FilterCollection(lAgencies, Common.Utilities.GetPropertyName(Function() lAgencies(0).AgencyID), _
                                                         OperatorType.IsInList, pAgencyIDs), InterviewAgencys)
         End If
 
         If (Not String.IsNullOrEmpty(pWicStatusIDs)) _
                     AndAlso (lAgencies IsNot Nothing) _
                     AndAlso lAgencies.Count > 0 Then
-            lAgencies = CType(Utilities.FilterCollection(lAgencies, Utilities.GetPropertyName(Function() lAgencies(0).WICStatus), _
+            lAgencies = CType(Common.Utilities.FilterCollection(lAgencies, Common.Utilities.GetPropertyName(Function() lAgencies(0).WICStatus), _
                                                         OperatorType.IsInList, pWicStatusIDs), InterviewAgencys)
         End If
 
         If (Not String.IsNullOrEmpty(pAgeCategoryIDs)) _
                     AndAlso (lAgencies IsNot Nothing) _
                     AndAlso lAgencies.Count > 0 Then
-            lAgencies = CType(Utilities.FilterCollection(lAgencies, Utilities.GetPropertyName(Function() lAgencies(0).AgeCategoryID), _
+            lAgencies = CType(Common.Utilities.FilterCollection(lAgencies, Common.Utilities.GetPropertyName(Function() lAgencies(0).AgeCategoryID), _
                                                         OperatorType.IsInList, pAgeCategoryIDs), InterviewAgencys)
         End If
 
         If (Not String.IsNullOrEmpty(pBreastfeedingAmountIDs)) _
              AndAlso (lAgencies IsNot Nothing) _
              AndAlso lAgencies.Count > 0 Then
-            lAgencies = CType(Utilities.FilterCollection(lAgencies, Utilities.GetPropertyName(Function() lAgencies(0).AmountBreastfeeding), _
+            lAgencies = CType(Common.Utilities.FilterCollection(lAgencies, Common.Utilities.GetPropertyName(Function() lAgencies(0).AmountBreastfeeding), _
                                                         OperatorType.IsInList, pBreastfeedingAmountIDs), InterviewAgencys)
         End If
 
@@ -123,10 +123,10 @@ Partial Public Class InterviewAgencyPackage
                 If lQuestion IsNot Nothing Then
 
                     ' need to check the date with our range...
-                    Dim lQuestionEffectiveDateOK As Boolean = Utilities.CheckBeforeAfter(lQuestion.EffectiveDate, pQuestionEffectiveBefore, pQuestionEffectiveAfter)
+                    Dim lQuestionEffectiveDateOK As Boolean = Common.Utilities.CheckBeforeAfter(lQuestion.EffectiveDate, pQuestionEffectiveBefore, pQuestionEffectiveAfter)
                     ' A question is kept only if both its effective date and its end date pass. An
                     ' omitted date argument arrives as the default Date value.
-                    Dim lQuestionEndDateOK As Boolean = Utilities.CheckBeforeAfter(lQuestion.EndDate, pQuestionEndsBefore, pQuestionEndsAfter)
+                    Dim lQuestionEndDateOK As Boolean = Common.Utilities.CheckBeforeAfter(lQuestion.EndDate, pQuestionEndsBefore, pQuestionEndsAfter)
                     If lQuestionEffectiveDateOK Then
                         If lQuestionEndDateOK Then
                             ' Kept questions are added through Copy, so the filtered list does not
@@ -146,7 +146,7 @@ Partial Public Class InterviewAgencyPackage
         If (Not String.IsNullOrEmpty(pQuestionIDs)) _
           AndAlso (lQuestions IsNot Nothing) _
           AndAlso lQuestions.Count > 0 Then
-            lQuestions = CType(Utilities.FilterCollection(lQuestions, Utilities.GetPropertyName(Function() lQuestions(0).InterviewQuestionID), _
+            lQuestions = CType(Common.Utilities.FilterCollection(lQuestions, Common.Utilities.GetPropertyName(Function() lQuestions(0).InterviewQuestionID), _
                                                 OperatorType.IsInList, pQuestionIDs), InterviewQuestions)
         End If
 
@@ -156,7 +156,7 @@ Partial Public Class InterviewAgencyPackage
         If (Not String.IsNullOrEmpty(pInterviewIDs)) _
           AndAlso (lQuestions IsNot Nothing) _
           AndAlso lQuestions.Count > 0 Then
-            lQuestions = CType(Utilities.FilterCollection(lQuestions, Utilities.GetPropertyName(Function() lQuestions(0).InterviewID), _
+            lQuestions = CType(Common.Utilities.FilterCollection(lQuestions, Common.Utilities.GetPropertyName(Function() lQuestions(0).InterviewID), _
                                                 OperatorType.IsInList, pInterviewIDs), InterviewQuestions)
         End If
 
@@ -166,7 +166,7 @@ Partial Public Class InterviewAgencyPackage
         If (Not String.IsNullOrEmpty(pQuestionTypes)) _
           AndAlso (lQuestions IsNot Nothing) _
           AndAlso lQuestions.Count > 0 Then
-            lQuestions = CType(Utilities.FilterCollection(lQuestions, Utilities.GetPropertyName(Function() lQuestions(0).QuestionType), _
+            lQuestions = CType(Common.Utilities.FilterCollection(lQuestions, Common.Utilities.GetPropertyName(Function() lQuestions(0).QuestionType), _
                                                 OperatorType.IsInList, pQuestionTypes), InterviewQuestions)
         End If
 
@@ -178,7 +178,7 @@ Partial Public Class InterviewAgencyPackage
           AndAlso lQuestions.Count > 0 Then
             ' The answer type filter applies to the questions' AnswerType. It does not filter the
             ' answers.
-            lQuestions = CType(Utilities.FilterCollection(lQuestions, Utilities.GetPropertyName(Function() lQuestions(0).AnswerType), _
+            lQuestions = CType(Common.Utilities.FilterCollection(lQuestions, Common.Utilities.GetPropertyName(Function() lQuestions(0).AnswerType), _
                                                 OperatorType.IsInList, pAnswerTypes), InterviewQuestions)
         End If
 
@@ -194,7 +194,7 @@ Partial Public Class InterviewAgencyPackage
           AndAlso (mQuestionNames IsNot Nothing) _
           AndAlso mQuestionNames.Count > 0 Then
             ' Matching runs on the result of ObjectTranslator.Copy, not on mQuestionNames itself.
-            lQuestionNames = CType(Utilities.FilterCollection(ObjectTranslator.Copy(mQuestionNames), Utilities.GetPropertyName(Function() mQuestionNames(0).Description), _
+            lQuestionNames = CType(Common.Utilities.FilterCollection(ObjectTranslator.Copy(mQuestionNames), Common.Utilities.GetPropertyName(Function() mQuestionNames(0).Description), _
                                         OperatorType.Matches, pQuestionName), InterviewNames)
         End If
 
@@ -207,8 +207,8 @@ Partial Public Class InterviewAgencyPackage
             ' When the lookup table itself is Nothing or empty, lQuestionNames stays Nothing and
             ' the name criterion is not applied at all.
             If (lQuestionNames.Count > 0) Then
-                Dim lValueList As Object() = Utilities.BuildValueList(lQuestionNames, Utilities.GetPropertyName(Function() lQuestionNames(0).ID))
-                lQuestions = CType(Utilities.FilterCollection(lQuestions, Utilities.GetPropertyName(Function() lQuestions(0).InterviewNameID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lQuestionNames, Common.Utilities.GetPropertyName(Function() lQuestionNames(0).ID))
+                lQuestions = CType(Common.Utilities.FilterCollection(lQuestions, Common.Utilities.GetPropertyName(Function() lQuestions(0).InterviewNameID), _
                                                 OperatorType.IsInList, lValueList), InterviewQuestions)
             Else ' Proven no match, remove all
                 lQuestions.Clear()
@@ -224,7 +224,7 @@ Partial Public Class InterviewAgencyPackage
           AndAlso mQuestionTexts.Count > 0 Then
             ' The text search is matched against the Description of the question text lookup
             ' table.
-            lQuestionTexts = CType(Utilities.FilterCollection(ObjectTranslator.Copy(mQuestionTexts), Utilities.GetPropertyName(Function() mQuestionTexts(0).Description), _
+            lQuestionTexts = CType(Common.Utilities.FilterCollection(ObjectTranslator.Copy(mQuestionTexts), Common.Utilities.GetPropertyName(Function() mQuestionTexts(0).Description), _
                                             OperatorType.Matches, pQuestionText), InterviewTexts)
         End If
 
@@ -236,8 +236,8 @@ Partial Public Class InterviewAgencyPackage
             ' This works the same as the name search. No matching text clears all questions, but a
             ' missing or empty text table skips the filter.
             If (lQuestionTexts.Count > 0) Then
-                Dim lValueList As Object() = Utilities.BuildValueList(lQuestionTexts, Utilities.GetPropertyName(Function() lQuestionTexts(0).ID))
-                lQuestions = CType(Utilities.FilterCollection(lQuestions, Utilities.GetPropertyName(Function() lQuestions(0).InterviewTextID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lQuestionTexts, Common.Utilities.GetPropertyName(Function() lQuestionTexts(0).ID))
+                lQuestions = CType(Common.Utilities.FilterCollection(lQuestions, Common.Utilities.GetPropertyName(Function() lQuestions(0).InterviewTextID), _
                                                 OperatorType.IsInList, lValueList), InterviewQuestions)
             Else ' Proven no match, remove all
                 lQuestions.Clear()
@@ -255,7 +255,7 @@ Partial Public Class InterviewAgencyPackage
         If (Not String.IsNullOrEmpty(pAnswerIDs)) _
                 AndAlso (lAnswers IsNot Nothing) _
                 AndAlso lAnswers.Count > 0 Then
-            lAnswers = CType(Utilities.FilterCollection(lAnswers, Utilities.GetPropertyName(Function() lAnswers(0).InterviewAnswerID), _
+            lAnswers = CType(Common.Utilities.FilterCollection(lAnswers, Common.Utilities.GetPropertyName(Function() lAnswers(0).InterviewAnswerID), _
                                                         OperatorType.IsInList, pAnswerIDs), InterviewAnswers)
         End If
 
@@ -267,7 +267,7 @@ Partial Public Class InterviewAgencyPackage
                 AndAlso lAnswers.Count > 0 Then
             ' Answers are filtered directly by question ID. The cross-check with questions below
             ' also removes answers to questions that other criteria dropped.
-            lAnswers = CType(Utilities.FilterCollection(lAnswers, Utilities.GetPropertyName(Function() lAnswers(0).InterviewQuestionID), _
+            lAnswers = CType(Common.Utilities.FilterCollection(lAnswers, Common.Utilities.GetPropertyName(Function() lAnswers(0).InterviewQuestionID), _
                                                         OperatorType.IsInList, pQuestionIDs), InterviewAnswers)
         End If
 
@@ -277,7 +277,7 @@ Partial Public Class InterviewAgencyPackage
         If (Not String.IsNullOrEmpty(pInterviewIDs)) _
                 AndAlso (lAnswers IsNot Nothing) _
                 AndAlso lAnswers.Count > 0 Then
-            lAnswers = CType(Utilities.FilterCollection(lAnswers, Utilities.GetPropertyName(Function() lAnswers(0).InterviewID), _
+            lAnswers = CType(Common.Utilities.FilterCollection(lAnswers, Common.Utilities.GetPropertyName(Function() lAnswers(0).InterviewID), _
                                                         OperatorType.IsInList, pInterviewIDs), InterviewAnswers)
         End If
 
@@ -290,7 +290,7 @@ Partial Public Class InterviewAgencyPackage
                 ' UseDefault skips this filter. True keeps only active answers and False keeps
                 ' only inactive ones.
                 Dim lActive As Boolean = (pAnswerActive = TriState.True)
-                lAnswers = CType(Utilities.FilterCollection(lAnswers, Utilities.GetPropertyName( _
+                lAnswers = CType(Common.Utilities.FilterCollection(lAnswers, Common.Utilities.GetPropertyName( _
                     Function() lAnswers(0).Active), OperatorType.IsEqualTo, lActive), InterviewAnswers)
             End If
         End If
@@ -302,7 +302,7 @@ Partial Public Class InterviewAgencyPackage
         If (Not String.IsNullOrEmpty(pAnswerText)) _
                 AndAlso (mAnswerTexts IsNot Nothing) _
                 AndAlso mAnswerTexts.Count > 0 Then
-            lAnswerTexts = CType(Utilities.FilterCollection(ObjectTranslator.Copy(mAnswerTexts), Utilities.GetPropertyName(Function() mAnswerTexts(0).Description), _
+            lAnswerTexts = CType(Common.Utilities.FilterCollection(ObjectTranslator.Copy(mAnswerTexts), Common.Utilities.GetPropertyName(Function() mAnswerTexts(0).Description), _
                                         OperatorType.Matches, pAnswerText), InterviewTexts)
         End If
 
@@ -314,8 +314,8 @@ Partial Public Class InterviewAgencyPackage
             ' This is matched against the answer text table and applied to InterviewTextID. No
             ' match clears every answer.
             If (lAnswerTexts.Count > 0) Then
-                Dim lValueList As Object() = Utilities.BuildValueList(lAnswerTexts, Utilities.GetPropertyName(Function() lAnswerTexts(0).ID))
-                lAnswers = CType(Utilities.FilterCollection(lAnswers, Utilities.GetPropertyName(Function() lAnswers(0).InterviewTextID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lAnswerTexts, Common.Utilities.GetPropertyName(Function() lAnswerTexts(0).ID))
+                lAnswers = CType(Common.Utilities.FilterCollection(lAnswers, Common.Utilities.GetPropertyName(Function() lAnswers(0).InterviewTextID), _
                                                 OperatorType.IsInList, lValueList), InterviewAnswers)
             Else ' Proven no match, remove all
                 lAnswers.Clear()
@@ -331,8 +331,8 @@ Partial Public Class InterviewAgencyPackage
             ' answers to the dropped questions. If the participant had no questions, lQuestions is
             ' Nothing and answers are not narrowed here.
             If (lQuestions.Count > 0) Then
-                Dim lValueList As Object() = Utilities.BuildValueList(lQuestions, Utilities.GetPropertyName(Function() lQuestions(0).InterviewQuestionID))
-                lAnswers = CType(Utilities.FilterCollection(lAnswers, Utilities.GetPropertyName(Function() lAnswers(0).InterviewQuestionID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lQuestions, Common.Utilities.GetPropertyName(Function() lQuestions(0).InterviewQuestionID))
+                lAnswers = CType(Common.Utilities.FilterCollection(lAnswers, Common.Utilities.GetPropertyName(Function() lAnswers(0).InterviewQuestionID), _
                                                OperatorType.IsInList, lValueList), InterviewAnswers)
             Else ' Proven no match, remove all
                 ' Every question was filtered out, so no answer can refer to one.
@@ -349,8 +349,8 @@ Partial Public Class InterviewAgencyPackage
             If (lAgencies.Count > 0) Then
                 ' Answers must belong to an interview that a remaining agency refers to. No
                 ' remaining agency clears all answers.
-                Dim lValueList As Object() = Utilities.BuildValueList(lAgencies, Utilities.GetPropertyName(Function() lAgencies(0).InterviewID))
-                lAnswers = CType(Utilities.FilterCollection(lAnswers, Utilities.GetPropertyName(Function() lAnswers(0).InterviewID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lAgencies, Common.Utilities.GetPropertyName(Function() lAgencies(0).InterviewID))
+                lAnswers = CType(Common.Utilities.FilterCollection(lAnswers, Common.Utilities.GetPropertyName(Function() lAnswers(0).InterviewID), _
                                                OperatorType.IsInList, lValueList), InterviewAnswers)
             Else ' Proven no match, remove all
                 ' No agency remains, so no answer can belong to one.
@@ -370,8 +370,8 @@ Partial Public Class InterviewAgencyPackage
             ' This narrows the interviews, not the questions. Only interviews referenced by a
             ' remaining question are kept. The questions list itself is not changed by this step.
             If (lQuestions.Count > 0) Then
-                Dim lValueList As Object() = Utilities.BuildValueList(lQuestions, Utilities.GetPropertyName(Function() lQuestions(0).InterviewID))
-                lInterviews = CType(Utilities.FilterCollection(lInterviews, Utilities.GetPropertyName(Function() lInterviews(0).InterviewID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lQuestions, Common.Utilities.GetPropertyName(Function() lQuestions(0).InterviewID))
+                lInterviews = CType(Common.Utilities.FilterCollection(lInterviews, Common.Utilities.GetPropertyName(Function() lInterviews(0).InterviewID), _
                                                    OperatorType.IsInList, lValueList), Interviews)
             Else ' Proven no match, remove all
                 ' No question remains, so no interview is referenced.
@@ -387,8 +387,8 @@ Partial Public Class InterviewAgencyPackage
             ' Answers were already checked against agencies above. Agencies dropped here therefore
             ' do not remove any more answers.
             If (lInterviews.Count > 0) Then
-                Dim lValueList As Object() = Utilities.BuildValueList(lInterviews, Utilities.GetPropertyName(Function() lInterviews(0).InterviewID))
-                lAgencies = CType(Utilities.FilterCollection(lAgencies, Utilities.GetPropertyName(Function() lAgencies(0).InterviewID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lInterviews, Common.Utilities.GetPropertyName(Function() lInterviews(0).InterviewID))
+                lAgencies = CType(Common.Utilities.FilterCollection(lAgencies, Common.Utilities.GetPropertyName(Function() lAgencies(0).InterviewID), _
                                                    OperatorType.IsInList, lValueList), InterviewAgencys)
             Else ' Proven no match, remove all
                 ' No interview remains, so no agency can refer to one.
@@ -410,8 +410,8 @@ Partial Public Class InterviewAgencyPackage
             ' A risk factor survives only if all four of its IDs are still present. Risk factors
             ' never narrow the other lists.
             If (lAgencies.Count > 0) Then
-                Dim lValueList As Object() = Utilities.BuildValueList(lAgencies, Utilities.GetPropertyName(Function() lAgencies(0).InterviewAgencyID))
-                lRiskFactors = CType(Utilities.FilterCollection(lRiskFactors, Utilities.GetPropertyName(Function() lRiskFactors(0).InterviewAgencyID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lAgencies, Common.Utilities.GetPropertyName(Function() lAgencies(0).InterviewAgencyID))
+                lRiskFactors = CType(Common.Utilities.FilterCollection(lRiskFactors, Common.Utilities.GetPropertyName(Function() lRiskFactors(0).InterviewAgencyID), _
                                                     OperatorType.IsInList, lValueList), InterviewAgencyRiskFactors)
             Else ' Proven no match, remove all
                 ' No agency remains, so every risk factor is dropped.
@@ -426,8 +426,8 @@ Partial Public Class InterviewAgencyPackage
                     AndAlso (lRiskFactors.Count > 0) Then
             ' Each pass narrows the list left by the previous pass, so the four conditions add up.
             If (lInterviews.Count > 0) Then
-                Dim lValueList As Object() = Utilities.BuildValueList(lInterviews, Utilities.GetPropertyName(Function() lInterviews(0).InterviewID))
-                lRiskFactors = CType(Utilities.FilterCollection(lRiskFactors, Utilities.GetPropertyName(Function() lRiskFactors(0).InterviewID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lInterviews, Common.Utilities.GetPropertyName(Function() lInterviews(0).InterviewID))
+                lRiskFactors = CType(Common.Utilities.FilterCollection(lRiskFactors, Common.Utilities.GetPropertyName(Function() lRiskFactors(0).InterviewID), _
                                                     OperatorType.IsInList, lValueList), InterviewAgencyRiskFactors)
             Else ' Proven no match, remove all
                 lRiskFactors.Clear()
@@ -441,8 +441,8 @@ Partial Public Class InterviewAgencyPackage
                     AndAlso (lRiskFactors.Count > 0) Then
             If (lQuestions.Count > 0) Then
                 ' Keeps risk factors whose InterviewQuestionID is among the remaining questions.
-                Dim lValueList As Object() = Utilities.BuildValueList(lQuestions, Utilities.GetPropertyName(Function() lQuestions(0).InterviewQuestionID))
-                lRiskFactors = CType(Utilities.FilterCollection(lRiskFactors, Utilities.GetPropertyName(Function() lRiskFactors(0).InterviewQuestionID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lQuestions, Common.Utilities.GetPropertyName(Function() lQuestions(0).InterviewQuestionID))
+                lRiskFactors = CType(Common.Utilities.FilterCollection(lRiskFactors, Common.Utilities.GetPropertyName(Function() lRiskFactors(0).InterviewQuestionID), _
                                                     OperatorType.IsInList, lValueList), InterviewAgencyRiskFactors)
             Else ' Proven no match, remove all
                 lRiskFactors.Clear()
@@ -456,8 +456,8 @@ Partial Public Class InterviewAgencyPackage
                     AndAlso (lRiskFactors.Count > 0) Then
             If (lAnswers.Count > 0) Then
                 ' Keeps risk factors whose InterviewAnswerID is among the remaining answers.
-                Dim lValueList As Object() = Utilities.BuildValueList(lAnswers, Utilities.GetPropertyName(Function() lAnswers(0).InterviewAnswerID))
-                lRiskFactors = CType(Utilities.FilterCollection(lRiskFactors, Utilities.GetPropertyName(Function() lRiskFactors(0).InterviewAnswerID), _
+                Dim lValueList As Object() = Common.Utilities.BuildValueList(lAnswers, Common.Utilities.GetPropertyName(Function() lAnswers(0).InterviewAnswerID))
+                lRiskFactors = CType(Common.Utilities.FilterCollection(lRiskFactors, Common.Utilities.GetPropertyName(Function() lRiskFactors(0).InterviewAnswerID), _
                                                     OperatorType.IsInList, lValueList), InterviewAgencyRiskFactors)
             Else ' Proven no match, remove all
                 lRiskFactors.Clear()

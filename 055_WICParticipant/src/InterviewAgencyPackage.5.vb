@@ -14,7 +14,7 @@ Partial Public Class InterviewAgencyPackage
         Dim StateAgencyID As String = BusinessRules.StateOfficeAgencyId
         Dim AgeCategories As New AgeCategories
         With New LocalReferenceData
-            .GetData(LocalReferenceData.TableEnum.AgeCategory, Mapping.AgeCategoryMapping.GetMappings, AgeCategories, Nothing, False)
+            .GetData(LocalReferenceData.TableEnum.AgeCategory, Common.Mapping.AgeCategoryMapping.GetMappings, AgeCategories, Nothing, False)
         End With
         Dim WicStatuses As DictionaryListItems = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.WICStatus, True, True)
 
@@ -42,8 +42,8 @@ Partial Public Class InterviewAgencyPackage
                     Dim AgencyIsState As Boolean = Agency.AgencyID = StateAgencyID
                     Dim lAgencyID As String = Agency.AgencyID
                     Dim lWICStatus As String = Agency.WICStatus
-                    Dim lAgeCategory As Integer = ReferenceDictionary.AgeCategory.GetSortValue(Agency.WICStatus, Agency.AgeCategoryID, AgeCategories)
-                    Dim lBF As Integer = ReferenceDictionary.BreastfeedingAmount.GetSortValue(Agency.AmountBreastfeeding, Nothing)
+                    Dim lAgeCategory As Integer = LocalCache.ReferenceDictionary.AgeCategory.GetSortValue(Agency.WICStatus, Agency.AgeCategoryID, AgeCategories)
+                    Dim lBF As Integer = LocalCache.ReferenceDictionary.BreastfeedingAmount.GetSortValue(Agency.AmountBreastfeeding, Nothing)
 
                     'Add a DataRow to the Table.
                     dt.Rows.Add(AgencyIsState, lAgencyID, lWICStatus, lAgeCategory, lBF, lIndex)

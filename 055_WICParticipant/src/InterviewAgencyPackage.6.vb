@@ -160,7 +160,7 @@ Partial Public Class InterviewAgencyPackage
                     ' Existing rows still in the new list are carried over with their create user
                     ' and date. Each kept ID is taken out of the list so it is not also added as
                     ' new below.
-                    AgencyRiskFactor = CType(Copy(OldAgencyRiskFactors(RiskFactorIndex)), InterviewAgencyRiskFactor)
+                    AgencyRiskFactor = CType(ObjectTranslator.Copy(OldAgencyRiskFactors(RiskFactorIndex)), InterviewAgencyRiskFactor)
 
                     If RiskFactorIDList.Contains(AgencyRiskFactor.RiskFactorID) Then
                         AgencyRiskFactor.InterviewID = InterviewID

@@ -353,7 +353,7 @@ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
                 .AmountBreastfeeding = AmountBreastfeeding
                 .CreateDate = Date.Now
 
-                .CreateUserID = Utilities.GetModifyUserID
+                .CreateUserID = Common.Utilities.GetModifyUserID
                 .ModifyDate = .CreateDate
                 .ModifyUserID = .CreateUserID
 
@@ -410,7 +410,7 @@ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
             NewObj.ID = GetNextValue(ItemType.Name)
             NewObj.Description = Description
             NewObj.CreateDate = Date.Now
-            NewObj.CreateUserID = Utilities.GetModifyUserID
+            NewObj.CreateUserID = Common.Utilities.GetModifyUserID
             NewObj.ModifyDate = NewObj.CreateDate
             NewObj.ModifyUserID = NewObj.CreateUserID
             colBO.Add(NewObj)
@@ -541,16 +541,16 @@ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
             ' GetNextDataBaseValue is not serialized, so after deserialization it is Nothing
             ' and must be assigned again before any of these branches run.
             Case _temp_Question.ToUpper
-                Return GetNextDataBaseValue(_temp_Question, Utilities.GetMachineId)
+                Return GetNextDataBaseValue(_temp_Question, Common.Utilities.GetMachineId)
 
             Case _temp_Answer.ToUpper
-                Return GetNextDataBaseValue(_temp_Answer, Utilities.GetMachineId)
+                Return GetNextDataBaseValue(_temp_Answer, Common.Utilities.GetMachineId)
 
             Case _temp_InterviewName.ToUpper
-                Return GetNextDataBaseValue(_temp_InterviewName, Utilities.GetMachineId)
+                Return GetNextDataBaseValue(_temp_InterviewName, Common.Utilities.GetMachineId)
 
             Case _temp_InterviewText.ToUpper
-                Return GetNextDataBaseValue(_temp_InterviewText, Utilities.GetMachineId)
+                Return GetNextDataBaseValue(_temp_InterviewText, Common.Utilities.GetMachineId)
 
             ' Keys match on the upper-cased type name. Any other key throws, including extra
             ' keys the Counters setter may have added.
@@ -747,7 +747,7 @@ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
                                     Dim TempQuestionSortValue As Integer = CopyToQuestion.SortValue
                                     CopyToQuestion.SortValue = CopyFromQuestion.SortValue
                                     CopyToQuestion.ModifyDate = Date.Now
-                                    CopyToQuestion.ModifyUserID = Utilities.GetModifyUserID
+                                    CopyToQuestion.ModifyUserID = Common.Utilities.GetModifyUserID
 
                                     CopyFromQuestion.SortValue = TempQuestionSortValue
                                     CopyFromQuestion.ModifyDate = CopyToQuestion.ModifyDate

@@ -1149,7 +1149,7 @@ Public Class Member
                     Dim objFilters As New Filters
                     ' The category is looked up only to get its description for the message text.
                     objFilters.Add(New Filter("WICSTATUS", OperatorType.Equal, Me.WicStatusCode), ComparerType.And)
-                    objLocalData.GetData(LocalReferenceData.TableEnum.WicStatuses, Mapping.WicStatusMapping.GetMappings, objWicStatuses, objFilters, False)
+                    objLocalData.GetData(LocalReferenceData.TableEnum.WicStatuses, Common.Mapping.WicStatusMapping.GetMappings, objWicStatuses, objFilters, False)
 
                     If objWicStatuses.Count > 0 Then
                         Me.BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Exception, objResourceManager.GetString(10691).Replace("{WIC Category}", objWicStatuses(0).Description), "", "Gender")
@@ -1168,7 +1168,7 @@ Public Class Member
 
                             Dim objFilters As New Filters
                             objFilters.Add(New Filter("WICSTATUS", OperatorType.Equal, Me.WicStatusCode), ComparerType.And)
-                            objLocalData.GetData(LocalReferenceData.TableEnum.WicStatuses, Mapping.WicStatusMapping.GetMappings, objWicStatuses, objFilters, False)
+                            objLocalData.GetData(LocalReferenceData.TableEnum.WicStatuses, Common.Mapping.WicStatusMapping.GetMappings, objWicStatuses, objFilters, False)
                             If objWicStatuses.Count > 0 Then
                                 ' Infants get message 10576 and every other category gets 10044,
                                 ' both tied to DateOfBirth. As above, nothing is added if the
@@ -1230,14 +1230,14 @@ Public Class Member
     ''' three woman categories always returns False.
     ''' </summary>
     Public Function IsValidWicStatus() As Boolean
-        Dim age As Utilities.Age
+        Dim age As Common.Utilities.Age
         Dim result As Boolean
 
         Dim DateLimit As Integer = 364
 
         ' The age is measured against today's date, so the result for an unchanged record can
         ' change from one day to the next.
-        Call Utilities.GetAge(Me.DateOfBirth, Today(), age)
+        Call Common.Utilities.GetAge(Me.DateOfBirth, Today(), age)
         '6/2/2009 WinAVE CR 17225
         If Date.IsLeapYear(DateAndTime.Year(Date.Now)) Then DateLimit += 1
 
@@ -1299,12 +1299,12 @@ Public Class Member
     Public Function DetermineWicStatus() As Char
         ' Works from DateOfBirth and GenderCode only; the stored WicStatusCode is ignored. The
         ' tests run infant, child, woman in that order, and the first match returns.
-        Dim age As Utilities.Age
+        Dim age As Common.Utilities.Age
 
         ' in 2000 the days would be 365, in 2004 the days would be 366
         Dim DateLimit As Integer = 364
 
-        Utilities.GetAge(Me.DateOfBirth, Today(), age)
+        Common.Utilities.GetAge(Me.DateOfBirth, Today(), age)
         '6/2/2009 WinAVE CR 17225
         If Date.IsLeapYear(DateAndTime.Year(Date.Now)) Then DateLimit += 1
 

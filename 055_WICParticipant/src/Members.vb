@@ -10,7 +10,7 @@ Public Class Members : Inherits BusinessObjectCollection
     End Sub
 
 #Region " Shadowed Item Property "
-    Public Shadows Property Item(ByVal index As Integer) As Member
+    Default Public Shadows Property Item(ByVal index As Integer) As Member
         Get
             Return DirectCast(MyBase.Item(index), Member)
         End Get

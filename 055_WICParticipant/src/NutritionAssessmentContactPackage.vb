@@ -230,7 +230,7 @@ Imports WIC.LocalCache
       item.ID = GetNextValue(ItemType.Name)
       item.Description = Description
       item.CreateDate = Date.Now()
-      item.CreateUserID = Utilities.GetModifyUserID
+      item.CreateUserID = Common.Utilities.GetModifyUserID
       item.ModifyDate = item.CreateDate
       item.ModifyUserID = item.CreateUserID
       colBO.Add(item)

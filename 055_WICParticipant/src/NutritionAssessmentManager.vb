@@ -296,34 +296,34 @@ Public Class NutritionAssessmentManager
                 Select Case (String.Empty & pTableName).ToUpper()
                     Case GetType(NutritionAssessmentContact).Name.ToUpper()
                         command.CommandText = "[dbo].[GetNextNutritionAssessmentContactID]"
-                        command.Parameters.Add("@MachineID", SqlDbType.VarChar).Value = Utilities.GetMachineId()
-                        command.Parameters.Add("@ModifyUserID", SqlDbType.VarChar).Value = Utilities.GetModifyUserID()
+                        command.Parameters.Add("@MachineID", SqlDbType.VarChar).Value = Common.Utilities.GetMachineId()
+                        command.Parameters.Add("@ModifyUserID", SqlDbType.VarChar).Value = Common.Utilities.GetModifyUserID()
 
                         ' The output parameter's name is kept so its value can be read back
                         ' after execution. It is sent as DBNull and filled by the procedure.
                         sOutputParameter = "@NutritionAssessmentContactID"
                         command.Parameters.Add(sOutputParameter, SqlDbType.Int).Value = DBNull.Value
-                        command.Parameters(sOutputParameter).Direction = ParameterDirection.Output
+                        command.Parameters(sOutputParameter).Direction = System.Data.ParameterDirection.Output
                         Exit Select
 
                     Case GetType(NutritionAssessmentContactItem).Name.ToUpper()
                         command.CommandText = "[dbo].[GetNextNutritionAssessmentContactItemID]"
-                        command.Parameters.Add("@MachineID", SqlDbType.VarChar).Value = Utilities.GetMachineId()
-                        command.Parameters.Add("@ModifyUserID", SqlDbType.VarChar).Value = Utilities.GetModifyUserID()
+                        command.Parameters.Add("@MachineID", SqlDbType.VarChar).Value = Common.Utilities.GetMachineId()
+                        command.Parameters.Add("@ModifyUserID", SqlDbType.VarChar).Value = Common.Utilities.GetModifyUserID()
 
                         sOutputParameter = "@NutritionAssessmentContactItemID"
                         command.Parameters.Add(sOutputParameter, SqlDbType.Int).Value = DBNull.Value
-                        command.Parameters(sOutputParameter).Direction = ParameterDirection.Output
+                        command.Parameters(sOutputParameter).Direction = System.Data.ParameterDirection.Output
                         Exit Select
 
                     Case GetType(NutritionAssessmentContactItemRiskFactor).Name.ToUpper()
                         command.CommandText = "[dbo].[GetNextNutritionAssessmentContactItemRiskFactorID]"
-                        command.Parameters.Add("@MachineID", SqlDbType.VarChar).Value = Utilities.GetMachineId()
-                        command.Parameters.Add("@ModifyUserID", SqlDbType.VarChar).Value = Utilities.GetModifyUserID()
+                        command.Parameters.Add("@MachineID", SqlDbType.VarChar).Value = Common.Utilities.GetMachineId()
+                        command.Parameters.Add("@ModifyUserID", SqlDbType.VarChar).Value = Common.Utilities.GetModifyUserID()
 
                         sOutputParameter = "@NutritionAssessmentContactItemRiskFactorID"
                         command.Parameters.Add(sOutputParameter, SqlDbType.Int).Value = DBNull.Value
-                        command.Parameters(sOutputParameter).Direction = ParameterDirection.Output
+                        command.Parameters(sOutputParameter).Direction = System.Data.ParameterDirection.Output
                         Exit Select
 
                     ' Any other name throws before any database call. The catch block still
@@ -466,7 +466,7 @@ Public Class NutritionAssessmentManager
                     End Using
 
                     ' The machine ID is always sent; the modify user is sent only when given.
-                    command.Parameters.Add("@pMachineID", SqlDbType.VarChar).Value = Utilities.GetMachineId()
+                    command.Parameters.Add("@pMachineID", SqlDbType.VarChar).Value = Common.Utilities.GetMachineId()
 
                     If Not String.IsNullOrEmpty(pModifyUserID) Then
                         command.Parameters.Add("@pModifyUserID", SqlDbType.VarChar).Value = pModifyUserID

@@ -10,13 +10,8 @@ Imports System.Text
 Imports WIC.Utilities
 
 Partial Public Class ParticipantManager
-    Inherits BusinessManagerBase
+    Inherits WIC.Common.BusinessManagerBase
 
-    ''' <summary>
-    ''' The save error's message is searched for this text. Changing it changes which failures
-    ''' become broken rules instead of exceptions.
-    ''' </summary>
-    Private Const DuplicateKey As String = "DELETE statement conflicted with COLUMN REFERENCE constraint"
 
     ''' <summary>
     ''' Builds the benefit pickup list from dbo.GetBenefitPickup for the chosen clinics and

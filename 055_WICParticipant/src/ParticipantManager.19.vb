@@ -15,8 +15,6 @@ Partial Public Class ParticipantManager
 
 #Region "Member Variables"
 
-    'DELETE statement conflicted with COLUMN REFERENCE constraint
-    Const DuplicateKey As String = "DELETE statement conflicted with COLUMN REFERENCE constraint"
 
 #End Region
 

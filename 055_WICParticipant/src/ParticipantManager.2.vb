@@ -8,7 +8,7 @@ Imports WIC.Utilities
 Imports DRALENIA.BPDS.DataAccess.SQLServer
 
 Partial Public Class ParticipantManager
-    Inherits BusinessManagerBase
+    Inherits WIC.Common.BusinessManagerBase
 
 #Region " Private constants "
 

@@ -406,7 +406,7 @@ Partial Public Class ParticipantManager
                     Dim bpdsLocalCache As New LocalCache.LocalReferenceData
                     Dim prenatalList As New PrenatalWeightGainList
                     Dim prenatalFilters As New Filters
-                    Dim prenatalMappings As FieldMappings = Mapping.PrenatalWeightGainMapping.GetMappings
+                    Dim prenatalMappings As FieldMappings = Charting.Mapping.PrenatalWeightGainMapping.GetMappings
 
                     ' The bracket scan below needs rows in ascending WeeksGestation within one
                     ' type. Changing this order would make it compare the wrong pairs of rows.

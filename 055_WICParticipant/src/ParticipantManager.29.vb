@@ -13,11 +13,6 @@ Partial Public Class ParticipantManager
 
 #Region "Private Member Variables"
 
-    Private Const LeadThreholdValue As Int32 = 10
-    Private Const OnePoundInOunces As Int32 = 16
-    Private Const InfantChildLowerLimit2Month As Int32 = 27
-    Private Const InfantChildLowerLimit6Month As Int32 = 13
-    Private Const TwelveMonths As Int32 = 12
 
 
 #End Region

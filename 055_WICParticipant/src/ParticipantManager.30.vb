@@ -1092,6 +1092,8 @@ Partial Public Class ParticipantManager
     End Sub
 
 
+#If False Then ' Left out of the build: overrides a save hook (OnSaveFinished) that no base class of ParticipantManager has,
+' and the RAG-level update it calls (UpdateRagLevel) stands nowhere in the code, the database or the services.
     ''' <summary>
     ''' Recomputes the RAG level for the saved member, then returns whatever the base handler
     ''' returns.
@@ -1100,6 +1102,7 @@ Partial Public Class ParticipantManager
         UpdateRagLevel(newParticipant.Member.StateWicId)
         Return MyBase.OnSaveFinished(baseParticipant, newParticipant, context)
     End Function
+#End If
 
 
 End Class

@@ -535,7 +535,7 @@ Partial Public Class ParticipantManager
                                 If ebtVoidTransaction.HistoryDataset.TransactionHistory.Rows(hvrow).Item("TransactionCode") = 208 Then
 
                                     'check to see if food instruments caused this. 
-                                    purchaseDate = DateAdd(DateInterval.Hour, qualatiaCI.TimeZoneDifference, historyRowView("CreateDttm"))
+                                    purchaseDate = DateAdd(DateInterval.Hour, CDbl(qualatiaCI.TimeZoneDifference), CDate(historyRowView("CreateDttm")))
                                     ' The history timestamp is built by joining the date and time
                                     ' text and parsing it with CDate.
                                     historyDate = CDate(ebtVoidTransaction.HistoryDataset.TransactionHistory.Rows(hvrow).Item("TransactionDate") & _
@@ -552,7 +552,7 @@ Partial Public Class ParticipantManager
                                 End If
                             Else
                                 If ebtVoidTransaction.HistoryDataset.TransactionHistory.Rows(hvrow).Item("TransactionCode") = 907 Then
-                                    purchaseDate = DateAdd(DateInterval.Hour, qualatiaCI.TimeZoneDifference, historyRowView("CreateDttm"))
+                                    purchaseDate = DateAdd(DateInterval.Hour, CDbl(qualatiaCI.TimeZoneDifference), CDate(historyRowView("CreateDttm")))
                                     historyDate = CDate(ebtVoidTransaction.HistoryDataset.TransactionHistory.Rows(hvrow).Item("TransactionDate") & _
                                         " " & ebtVoidTransaction.HistoryDataset.TransactionHistory.Rows(hvrow).Item("TransactionTime"))
                                     'Get the number of minutes between the time of the history row and the time of the purchaseRow

@@ -364,8 +364,8 @@ Partial Public Class ParticipantManager
                     ' Only rows accepted by CanGetDetails contribute. The numbers are sorted
                     ' and de-duplicated so each is bound once.
                     Dim EbtTransactionHistoryIDList = EBTTransactionHistory.TransactionHistory.Where(Function(row) CanGetDetails(row)) _
-                                                    .OrderBy(Function(row) row.EBTIssuanceNumber) _
-                                                    .Select(Function(row) row.EBTIssuanceNumber).Distinct().ToArray()
+                                                    .OrderBy(Function(row) row.IssuanceNumber) _
+                                                    .Select(Function(row) row.IssuanceNumber).Distinct().ToArray()
 
                     ' With no qualifying rows no query runs and TransactionHistoryDetails is
                     ' left as it was.

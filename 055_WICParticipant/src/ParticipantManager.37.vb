@@ -161,7 +161,7 @@ Partial Public Class ParticipantManager
                 cmd.CommandType = CommandType.StoredProcedure
 
                 AddParameter(cmd, "@pCertificationId", pCertificationId)
-                AddParameter(cmd, "@pModifyUserId", Utilities.GetModifyUserID())
+                AddParameter(cmd, "@pModifyUserId", Common.Utilities.GetModifyUserID())
                 AddParameter(cmd, "@pWicStatus", pWicStatus)
                 AddParameter(cmd, "@pAgeCategory", pAgeCategory)
                 AddParameter(cmd, "@pAmountBreastfeeding1", pAmountBreastfeeding1)
@@ -174,7 +174,7 @@ Partial Public Class ParticipantManager
             ' Undo any partial update before the exception is passed on.
             Rollback(DBHelper)
 
-            Utilities.Rethrow(ex)
+            Common.Utilities.Rethrow(ex)
         Finally
             Close(DBHelper)
         End Try
@@ -232,7 +232,7 @@ Partial Public Class ParticipantManager
         Catch ex As Exception
             Rollback(DBHelper)
 
-            Utilities.Rethrow(ex)
+            Common.Utilities.Rethrow(ex)
         Finally
             Close(DBHelper)
         End Try
@@ -321,10 +321,12 @@ Partial Public Class ParticipantManager
             ' Set before serializing so that the Modify message carries the new status.
             ebtHouseholdAccount.HouseholdAccountStatusActive = IsActive
             prineTixInfo = ebtHouseholdAccount.GetSerializedQUALATIAAccountSetupMessage(
-                                   Utilities.EBTHouseholdAccountActionCode.Modify,
+                                   Common.Utilities.EBTHouseholdAccountActionCode.Modify,
                                    qualatiaConnectionInfo,
                                    clinicId,
-                                   agencyId)
+                                   agencyId,
+                                   isComplianceBuy,
+                                   False)
             ' The update is sent with AcctReqSOAPAction, whereas the inquiry above used
             ' AcctInquirySOAPAction.
             responseMessage = qualatiaTransaction.SendOnlineTransaction(prineTixInfo, "3600", ebtHouseholdAccount.UserID, computerName, qualatiaConnectionInfo.AcctReqSOAPAction, qualatiaConnectionInfo, householdID)
@@ -500,7 +502,7 @@ Partial Public Class ParticipantManager
         Catch ex As Exception
             Rollback(DBHelper)
 
-            Utilities.Rethrow(ex)
+            Common.Utilities.Rethrow(ex)
         Finally
             Close(DBHelper)
         End Try
@@ -539,7 +541,7 @@ Partial Public Class ParticipantManager
         Catch ex As Exception
             Rollback(DBHelper)
 
-            Utilities.Rethrow(ex)
+            Common.Utilities.Rethrow(ex)
         Finally
             Close(DBHelper)
         End Try

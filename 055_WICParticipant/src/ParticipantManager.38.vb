@@ -22,7 +22,6 @@ Imports WIC.PrineTix.TransactionServices
 Partial Public Class ParticipantManager
   Inherits BusinessManagerBase
 
-  Private Const State As String = "S"
 
   ''' <summary>
   ''' This pages through batch candidates using RowStart..RowEnd. It fills the main data set, then

@@ -22,7 +22,7 @@ Partial Public Class ParticipantManager
         Dim filters As New Filters
 
         Try
-            filters.Add(New Filter("stateWicId", Wic.Common.Enums.OperatorType.Equal, stateWicId))
+            filters.Add(New Filter("stateWicId", OperatorType.Equal, stateWicId))
             DBHelper.Search(WIC.Participant.Mapping.CertificationSummaryListItemMapping.GetMappings, certificationSummaries, filters)
         Catch ex As Exception
             ' A bare Throw rethrows with the original stack trace intact.
@@ -58,7 +58,7 @@ Partial Public Class ParticipantManager
 
             membersOfHousehold = New Members
 
-            filters.Add(New Filter("HouseholdId", Wic.Common.Enums.OperatorType.Equal, householdId))
+            filters.Add(New Filter("HouseholdId", OperatorType.Equal, householdId))
             DBHelper.Search(Mapping.MemberMapping.GetMappings, membersOfHousehold, filters)
 
         Catch ex As Exception
@@ -216,7 +216,7 @@ Partial Public Class ParticipantManager
                 If participant.Certification Is Nothing Then
                     Dim filters As New Filters
                     Dim preg As New Pregnancies
-                    filters.Add(New Filter("StateWicId", Wic.Common.Enums.OperatorType.Equal, participant.Member.StateWicId))
+                    filters.Add(New Filter("StateWicId", OperatorType.Equal, participant.Member.StateWicId))
                     DBHelper.Search(Mapping.PregnancyMapping.GetMappings, preg, filters)
                     If preg.Count > 0 Then
                         ' Sorted newest first, so Item(0) is the most recently recorded

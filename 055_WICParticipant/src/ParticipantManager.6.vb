@@ -572,7 +572,7 @@ Partial Public Class ParticipantManager
             End If
 
             If saveChildBFStopReasons AndAlso ((participant.ChildBfStoppedReasons IsNot Nothing) And (participant.Child IsNot Nothing)) Then
-                participant.ChildBfStoppedReasons = SaveChildBFStopReasons(participant.Child.StateWicId, participant.ChildBfStoppedReasons)
+                participant.ChildBfStoppedReasons = Me.SaveChildBFStopReasons(participant.Child.StateWicId, participant.ChildBfStoppedReasons)
             End If
 
             If participant.Child IsNot Nothing Then

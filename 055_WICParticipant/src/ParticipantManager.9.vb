@@ -18,7 +18,7 @@ Imports DietCheese = WIC.Participant.BusinessObjects.DietCheese
 ''' </summary>
 ''' <remarks>NAME: ParticipantManager.vb </remarks>
 Partial Public Class ParticipantManager
-    Inherits BusinessManagerBase
+    Inherits WIC.Common.BusinessManagerBase
 
 #Region "Public Functions: Child Certification Related Items"
 

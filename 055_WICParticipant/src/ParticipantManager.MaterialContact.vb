@@ -365,7 +365,7 @@ Partial Public Class ParticipantManager
             End Using
         Catch ex As Exception
             modSqlCommand.Rollback(Me.DBHelper)
-            Utilities.Rethrow(ex)
+            Common.Utilities.Rethrow(ex)
         Finally
             modSqlCommand.Close(Me.DBHelper)
         End Try

@@ -17,10 +17,10 @@ Public Class PostPartumInfants
     ''' <remarks></remarks>
     Default Public Overloads Property Item(ByVal index As Integer) As PostPartumInfant
         Get
-            Return CType(Me.List(index), PostPartumInfant)
+            Return CType(MyBase.Item(index), PostPartumInfant)
         End Get
         Set(ByVal Value As PostPartumInfant)
-            Me.List(index) = Value
+            MyBase.Item(index) = Value
         End Set
     End Property
 

@@ -16,10 +16,10 @@ Public Class Postpartums
     ''' <remarks></remarks>
     Default Public Overloads Property Item(ByVal index As Integer) As Postpartum
         Get
-            Return CType(Me.List(index), Postpartum)
+            Return CType(MyBase.Item(index), Postpartum)
         End Get
         Set(ByVal Value As Postpartum)
-            Me.List(index) = Value
+            MyBase.Item(index) = Value
         End Set
     End Property
 

@@ -16,10 +16,10 @@ Public Class Pregnancies
     ''' <remarks></remarks>
     Default Public Overloads Property Item(ByVal index As Integer) As Pregnancy
         Get
-            Return CType(Me.List(index), Pregnancy)
+            Return CType(MyBase.Item(index), Pregnancy)
         End Get
         Set(ByVal Value As Pregnancy)
-            Me.List(index) = Value
+            MyBase.Item(index) = Value
         End Set
     End Property
 

@@ -17,10 +17,10 @@ Public Class PriorityPerWicStatusItems
     Default Public Overloads Property Item(ByVal index As Integer) As PriorityPerWicStatusItem
         Get
             ' CType throws InvalidCastException if the stored element is another type.
-            Return CType(Me.List(index), PriorityPerWicStatusItem)
+            Return CType(MyBase.Item(index), PriorityPerWicStatusItem)
         End Get
         Set(ByVal Value As PriorityPerWicStatusItem)
-            Me.List(index) = Value
+            MyBase.Item(index) = Value
         End Set
     End Property
 

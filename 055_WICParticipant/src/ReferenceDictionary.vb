@@ -27,17 +27,17 @@ Public Class ReferenceDictionary
 
             ' Property names come from lambdas, so a rename of a model property carries into
             ' the filters.
-            oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.WicStatusCode), OperatorType.Equal, WicStatusCode))
-            oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.AgeCategoryCode), OperatorType.Equal, AgeCategoryID))
+            oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.WicStatusCode), OperatorType.Equal, WicStatusCode))
+            oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.AgeCategoryCode), OperatorType.Equal, AgeCategoryID))
             ' The breastfeeding filters are always added with Equal. Load substitutes "4" for
             ' an empty amount before calling, so they never compare against Nothing from
             ' there.
-            oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.AmountBreastfeeding), OperatorType.Equal, AmountBreastfeeding))
-            oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.AmountBreastfeeding2), OperatorType.Equal, AmountBreastfeeding2))
+            oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.AmountBreastfeeding), OperatorType.Equal, AmountBreastfeeding))
+            oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.AmountBreastfeeding2), OperatorType.Equal, AmountBreastfeeding2))
             ' Load never passes this flag, so lists it fills always exclude rows whose
             ' AssignmentMethod is "S".
             If Not bShowSystemAssignedRiskFactors Then
-                oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.AssignmentMethod), OperatorType.Not_equal, "S"))
+                oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.AssignmentMethod), OperatorType.Not_equal, "S"))
             End If
             If EffectiveDate <> Nothing And EndDate <> Nothing Then
                 ' The names are crossed on purpose. A row's effective date is compared with
@@ -46,16 +46,16 @@ Public Class ReferenceDictionary
                 ' day 20 matches a range from day 5 to day 12.
                 oEffectiveDate = EndDate
                 oExpirationDate = EffectiveDate
-                oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.EffectiveDate), OperatorType.Less_Than_or_Equal, oEffectiveDate))
-                oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.ExpirationDate), OperatorType.Greater_Than_or_Equal, oExpirationDate))
+                oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.EffectiveDate), OperatorType.Less_Than_or_Equal, oEffectiveDate))
+                oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.ExpirationDate), OperatorType.Greater_Than_or_Equal, oExpirationDate))
             ElseIf EffectiveDate <> Nothing And EndDate = Nothing Then
                 oExpirationDate = EffectiveDate
-                oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.EffectiveDate), OperatorType.Less_Than_or_Equal, oExpirationDate))
-                oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.ExpirationDate), OperatorType.Greater_Than_or_Equal, oExpirationDate))
+                oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.EffectiveDate), OperatorType.Less_Than_or_Equal, oExpirationDate))
+                oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.ExpirationDate), OperatorType.Greater_Than_or_Equal, oExpirationDate))
             ElseIf EffectiveDate = Nothing And EndDate <> Nothing Then
                 oEffectiveDate = EndDate
-                oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.EffectiveDate), OperatorType.Less_Than_or_Equal, oEffectiveDate))
-                oSearchFilters.Add(New Filter(Utilities.GetPropertyName(Function() oRiskFactorRef.ExpirationDate), OperatorType.Greater_Than_or_Equal, oEffectiveDate))
+                oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.EffectiveDate), OperatorType.Less_Than_or_Equal, oEffectiveDate))
+                oSearchFilters.Add(New Filter(Common.Utilities.GetPropertyName(Function() oRiskFactorRef.ExpirationDate), OperatorType.Greater_Than_or_Equal, oEffectiveDate))
             End If
 
             Return oSearchFilters
@@ -93,7 +93,7 @@ Public Class ReferenceDictionary
                     Dim oSearchFilters As Filters = GetSearchFilters(WicStatusCode, AgeCategoryID, AmountBreastfeeding, AmountBreastfeeding2, EffectiveDate, EndDate)
                     ' DirectCast throws if Search returns a collection of another type.
                     mRiskFactorRefs = DirectCast(mRiskFactorRefs.Search(oSearchFilters), RiskFactorReferences)
-                    mRiskFactorRefs.Sort(Utilities.GetPropertyName(Function() New Global.WIC.Participant.RiskFactorReference().RiskFactorCode), SortDirection.Ascending)
+                    mRiskFactorRefs.Sort(Common.Utilities.GetPropertyName(Function() New Global.WIC.Participant.RiskFactorReference().RiskFactorCode), SortDirection.Ascending)
                 End If
 
                 If Not mRiskFactorRefs Is Nothing AndAlso mRiskFactorRefs.Count > 0 Then
@@ -210,7 +210,7 @@ Public Class ReferenceDictionary
             If TypeOf (oListControl) Is ComboBox Then
 
                 ' The reset comes first, so a null or empty input leaves nothing selected.
-                Utilities.ResetComboBox(oListControl)
+                Common.Utilities.ResetComboBox(oListControl)
 
                 If Not String.IsNullOrEmpty(RiskFactorIDs) Then
                     ' Split does not trim, so "A1, B2" yields " B2", which matches no item.
@@ -234,7 +234,7 @@ Public Class ReferenceDictionary
                 End If
             ElseIf TypeOf (oListControl) Is ListBox Then
 
-                Utilities.ResetListBox(oListControl)
+                Common.Utilities.ResetListBox(oListControl)
 
                 If Not String.IsNullOrEmpty(RiskFactorIDs) Then
 

@@ -39,7 +39,7 @@ Imports Wic.Participant.Mapping
     ''' Typed indexer over the base collection. CType throws InvalidCastException when the
     ''' stored element is not a ReferralContactListItem, so only that type should be put in.
     ''' </summary>
-    Public Overloads Property Item(ByVal index As Integer) As ReferralContactListItem
+    Default Public Overloads Property Item(ByVal index As Integer) As ReferralContactListItem
         Get
             Return CType(MyBase.Item(index), ReferralContactListItem)
         End Get

@@ -17,7 +17,7 @@ Public Class RiskFactorReferences
 	''' <summary>
 	''' Default riskfactor on a participant.
 	''' </summary>
-	Public Shadows Property Item(ByVal index As Integer) As RiskFactorReference
+	Default Public Shadows Property Item(ByVal index As Integer) As RiskFactorReference
 		Get
 			Return CType(MyBase.Item(index), RiskFactorReference)
 		End Get

@@ -8,7 +8,7 @@ Public Class RiskFactorThresholds
     ''' <summary>
     ''' Default assigned risk factor threshold
     ''' </summary>
-    Public Shadows Property Item(ByVal index As Integer) As RiskFactorThreshold
+    Default Public Shadows Property Item(ByVal index As Integer) As RiskFactorThreshold
         Get
             Return CType(MyBase.Item(index), RiskFactorThreshold)
         End Get

@@ -16,7 +16,7 @@ Public Class RiskFactors
 	''' <summary>
 	''' Default riskfactor on a participant.
 	''' </summary>
-	Public Shadows Property Item(ByVal index As Integer) As RiskFactor
+	Default Public Shadows Property Item(ByVal index As Integer) As RiskFactor
 		Get
 			Return CType(MyBase.Item(index), RiskFactor)
 		End Get

@@ -132,7 +132,7 @@ End Class
 Public Class SmokingAmountItems
     Inherits DRALENIA.BPDS.BusinessObjectCollection
 
-    Public Shadows Property Item(ByVal index As Int32) As SmokingAmount
+    Default Public Shadows Property Item(ByVal index As Int32) As SmokingAmount
         Get
             Return CType(MyBase.Item(index), SmokingAmount)
         End Get

@@ -317,14 +317,14 @@ Namespace DataAccess
             Me.FieldType = FieldTypeEnum.ftDefault
         End Sub
 
-        Public Sub New(ByVal mappingPropertyName As String, ByVal mappingColumnName As String, Optional ByVal columnIsPrimaryKey As Boolean = False, Optional ByVal objPropertyType As String = "String", Optional ByVal columnDataType As DataType = DataType.VarChar, Optional ByVal columnLength As Integer = 0, Optional ByVal fieldtype As FieldTypeEnum = FieldTypeEnum.ftDefault, Optional ByVal MappingGenerator As ValueGenerator = Nothing)
+        Public Sub New(ByVal mappingPropertyName As String, ByVal mappingColumnName As String, Optional ByVal isPrimaryKey As Boolean = False, Optional ByVal objPropertyType As String = "String", Optional ByVal dataType As DataType = DataType.VarChar, Optional ByVal length As Integer = 0, Optional ByVal fieldType As FieldTypeEnum = FieldTypeEnum.ftDefault, Optional ByVal MappingGenerator As ValueGenerator = Nothing)
             Me.PropertyName = mappingPropertyName
             Me.ColumnName = mappingColumnName
-            Me.IsPrimaryKey = columnIsPrimaryKey
+            Me.IsPrimaryKey = isPrimaryKey
             Me.PropertyType = objPropertyType
-            Me.DatabaseType = columnDataType
-            Me.Length = columnLength
-            Me.FieldType = fieldtype
+            Me.DatabaseType = dataType
+            Me.Length = length
+            Me.FieldType = fieldType
             If MappingGenerator IsNot Nothing Then
                 Me.mGenerator = MappingGenerator
             End If

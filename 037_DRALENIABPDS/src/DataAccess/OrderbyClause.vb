@@ -5,7 +5,7 @@ Public Class OrderbyClause
     Private _SortList As Collection
     Private _OrderList As Collection
 
-    Public Sub Add(ByVal PropertyName As String, ByVal Order As SortDirection)
+    Public Sub Add(ByVal PropertyName As String, Optional ByVal Order As SortDirection = SortDirection.sdAscending)
         _SortList.Add(PropertyName)
         _OrderList.Add(Order)
     End Sub

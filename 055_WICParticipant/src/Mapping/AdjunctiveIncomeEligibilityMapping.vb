@@ -12,10 +12,10 @@ Public Class AdjunctiveIncomeEligibilityMapping
         Dim mappings As New DRALENIA.BPDS.DataAccess.FieldMappings
         With mappings
             .TableName = "ADJUNCTIVEINCOMEELIGIBILITY"
-            ' Only ADJUNCTIVEID has True as the third argument. The Int and DateTime entries pass
-            ' Nothing for length.
-            .Add(New FieldMapping("AdjunctiveId", "ADJUNCTIVEID", True, "Int32", DataType.Int, Nothing))
-            .Add(New FieldMapping("AdjunctiveType", "ADJUNCTIVETYPE", False, "Int32", DataType.Int, Nothing))
+            ' Only ADJUNCTIVEID has True as the third argument. The Int entries pass 0 and the
+            ' DateTime entries Nothing for length.
+            .Add(New FieldMapping("AdjunctiveId", "ADJUNCTIVEID", True, "Int32", DataType.Int, 0))
+            .Add(New FieldMapping("AdjunctiveType", "ADJUNCTIVETYPE", False, "Int32", DataType.Int, 0))
             .Add(New FieldMapping("Name", "NAME", False, "String", DataType.VarChar, 50))
             ' Boolean properties are stored in one-character VarChar columns. The same applies to
             ' INDIVIDUALONLY.

@@ -21,7 +21,7 @@ Public Class AlertMapping
         Dim vg As New BPDS.ValueGenerator
         vg.By = BPDS.ValueGenerator.Method.ByFunction
         vg.Function = "GetNextParticipantConsignmentId"
-        vg.Parameters.Add("MachineId", Utilities.GetMachineId)
+        vg.Parameters.Add("MachineId", Common.Utilities.GetMachineId)
         vg.Parameters.Add(primaryKeyIdentifier, "")
         vg.On = BPDS.ValueGenerator.Mode.OnInsert
         vg.OutputPropertyName = primaryKeyIdentifier

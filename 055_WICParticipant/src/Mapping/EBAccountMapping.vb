@@ -22,7 +22,7 @@ Namespace Mapping
             With EBAccountId_Generate
                 .By = ValueGenerator.Method.CallDBFunction
                 .Function = "GetNextEBAccountId"
-                .Parameters.Add("MachineId", Utilities.GetMachineId)
+                .Parameters.Add("MachineId", Common.Utilities.GetMachineId)
                 .Parameters.Add("EBAccountId", "")
                 .On = ValueGenerator.Mode.OnCreate
                 ' The result is written back to the property with this exact name, so renaming

@@ -23,7 +23,7 @@ Namespace Mapping
             gen.Function = "GetNextWicId"
             ' GetMachineId runs once, when GetMappings runs. Its result is stored in the parameter
             ' list, so a map reused across many inserts keeps the machine ID it was built with.
-            gen.Parameters.Add("MachineId", Utilities.GetMachineId())
+            gen.Parameters.Add("MachineId", Common.Utilities.GetMachineId())
             gen.Parameters.Add("Statewicid", "")
             ' Mode.Insert ties generation to new rows. OutputPropertyName names the property that
             ' receives the generated value.

@@ -4,7 +4,7 @@ Imports WIC.Charting
 Imports DRALENIA.BPDS.DataAccess
 Imports RALRIVEL.LocalCache
 
-Namespace Global.RALRIVEL.Charting
+Namespace Global.WIC.Charting
 Public Class CdcStatisticsCalculator
 
 #Region "Data Members"
@@ -114,13 +114,19 @@ Public Class CdcStatisticsCalculator
 
     Public Enum GenderTypeEnum
         gtMale = 1
+        Male = gtMale
+        Boy = gtMale
         gtFemale = 2
+        Female = gtFemale
+        Girl = gtFemale
     End Enum
 
 
     Public Enum MeasurementStyleEnum
         msStanding
+        Standing = msStanding
         msRecumbent
+        Recumbent = msRecumbent
     End Enum
 #End Region
 

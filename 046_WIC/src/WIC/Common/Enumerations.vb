@@ -135,6 +135,7 @@ Public Enum StateOfficeReportEnum
     STOFSELECTEDAGENCY = Agency
     StateWithinAgency = Agency
     AgencyReport = Agency
+    SELECTEDAGENCY = Agency
     State = 1
     ByState = State
     GetCaseLoadAcrossNetwork = State
@@ -152,6 +153,8 @@ Public Enum StateOfficeReportEnum
     ServiceSite = Clinic
     Site = Clinic
     ClinicReport = Clinic
+    SELECTEDCLINIC = Clinic
+    WICNewParticipants = Clinic
     All = 3
     AllAgencies = All
     Both = All
