@@ -70,7 +70,7 @@ Public Class CachedReportedParticipationWICMonthlyUnduplicated
     ''' Always returns Nothing, so the cache falls back to its default key built from all
     ''' parameters.
     ''' </summary>
-    Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.[Shared].RequestContext) As String
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.[Shared].RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         Dim key As String = Nothing
 
         'The key will default to the one constructed based on all parameters, when key is null or not set.

@@ -57,7 +57,7 @@ Public Class CachedRptedParticipationVSCaseloadAssigned
     ''' <summary>
     ''' Always returns Nothing, so the cache uses its default key built from every parameter.
     ''' </summary>
-    Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.[Shared].RequestContext) As String
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.[Shared].RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         Dim key As String = Nothing
 
         'The key will default to the one constructed based on all parameters, when key is null or not set.

@@ -62,7 +62,7 @@ Public Class CachedrptFoodList
     ''' <summary>
     ''' Always returns Nothing, so the cache key defaults to one built from all parameters.
     ''' </summary>
-    Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.[Shared].RequestContext) As String
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.[Shared].RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         Dim key As String = Nothing
 
         'The key will default to the one constructed based on all parameters, when key is null or not set.

@@ -13,6 +13,8 @@ Public Class BackgroundReportProgressWorker
         SavingExcelFile
         SavingPDFData
         SavingPDFFile
+        OutputMessage = SavingExcelData
+        OutputAction = SavingExcelFile
     End Enum
 
     Public Sub New()

@@ -14,7 +14,7 @@ Namespace WIC.Reporting
         Private mSubName As String
         Private mPeriod As String
         Private mOutputPath As String
-        Private mOutputDestination As OutputDestination = OutputDestination.Viewer
+        Private mOutputDestination As OutputDestination
         Private mPaperOrientation As PaperOrientation = PaperOrientation.Default
         Private mShowProgressDialog As Boolean = True
 

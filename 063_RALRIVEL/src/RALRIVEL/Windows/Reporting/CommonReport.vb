@@ -7,7 +7,7 @@ Imports System.Data
 Imports Microsoft.Office.Interop
 
 
-Namespace RALRIVEL.Windows.Reporting
+Namespace WIC.Windows.Reporting
 
     ''' <summary>
     ''' Writes one DataTable to a workbook, spreading rows over as many sheets as the format's row
@@ -196,7 +196,7 @@ Namespace RALRIVEL.Windows.Reporting
                 fieldFormatList.Add("," & columnFormatString)
             Next
 
-            Dim exporter As New RALRIVEL.Windows.Reporting.ExportToExcel()
+            Dim exporter As New WIC.Windows.Reporting.ExportToExcel()
             ' reportTitle becomes the top title row, reportTitle2 the report name, reportTitle3
             ' the subtitle and reportTitle4 the period.
             exporter.SaveAsExcel(reportDataTable, reportTitle2, reportId, pageOrientation, fieldList.ToArray, reportTitle, userName, fieldFormatList.ToArray(), reportTitle4, savePath, reportTitle3)

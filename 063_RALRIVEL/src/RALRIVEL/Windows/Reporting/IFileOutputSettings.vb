@@ -1,6 +1,6 @@
 Imports RALRIVEL.Reporting
 
-Namespace RALRIVEL.Windows.Reporting
+Namespace WIC.Windows.Reporting
 ''' <summary>
 ''' DestinationPath must be set before the engine writes the file, either directly or through
 ''' ShowSaveDialog. ReportManager sets it directly when given a path and otherwise relies on the

@@ -1,6 +1,6 @@
 Imports RALRIVEL.Reporting
 
-Namespace RALRIVEL.Windows.Reporting
+Namespace WIC.Windows.Reporting
 ''' <summary>
 ''' Base of every output settings type. OutputDestination is read-only, so callers cannot redirect a
 ''' settings object by setting it.

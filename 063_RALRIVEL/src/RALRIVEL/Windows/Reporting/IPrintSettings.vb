@@ -1,6 +1,6 @@
 Imports RALRIVEL.Reporting
 
-Namespace RALRIVEL.Windows.Reporting
+Namespace WIC.Windows.Reporting
 ''' <summary>
 ''' Settings for printed output. Tray is a Crystal Reports paper source number and 0 means the
 ''' default source, so values are passed on without mapping. Collate only matters when Copies is

@@ -1,6 +1,6 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
-Namespace RALRIVEL.Windows.Reporting
+Namespace WIC.Windows.Reporting
 ''' <summary>
 ''' Contract for forms that show a Crystal ReportDocument. It is IDisposable so callers can release
 ''' the form after use.

@@ -1,6 +1,6 @@
 Imports RALRIVEL.Reporting
 
-Namespace RALRIVEL.Windows.Reporting
+Namespace WIC.Windows.Reporting
 ''' <summary>
 ''' Print settings plus the viewer that shows the report before it is printed.
 ''' </summary>

@@ -7,13 +7,13 @@ Imports RALRIVEL.Reporting
 Imports RALRIVEL.Common
 Imports RALRIVEL.Shared
 
-Namespace RALRIVEL.Windows.Reporting
+Namespace WIC.Windows.Reporting
 ''' <summary>
 ''' Base for report launchers. It runs an optional parameter dialog, then gets the data, then the
 ''' definition, and hands the definition to ReportManager.
 ''' </summary>
 Public MustInherit Class ReportInvoker
-    Inherits RALRIVEL.Windows.Common.ReportInvokerBase
+    Inherits WIC.Windows.Common.ReportInvokerBase
 
 #Region "Constructors"
     Public Sub New()
@@ -42,7 +42,7 @@ Public MustInherit Class ReportInvoker
 
 #Region "PROTECTED - "
     Protected Overridable Function CreateDialog() As System.Windows.Forms.Form
-        Return New RALRIVEL.Windows.Common.frmReportDialogBase(Me)
+        Return New WIC.Windows.Common.frmReportDialogBase(Me)
     End Function
 
     Protected Overridable Function GetReportData(ByVal ReportDialog As System.Windows.Forms.Form) As System.Data.DataSet
@@ -88,7 +88,7 @@ Public MustInherit Class ReportInvoker
 
 
             If ReportData IsNot Nothing Then
-                Dim ReportDefinition As RALRIVEL.Reporting.TTXReportDefinition = GetReportDefinition()
+                Dim ReportDefinition As WIC.Reporting.TTXReportDefinition = GetReportDefinition()
 
                 If ReportDefinition IsNot Nothing Then
 
@@ -97,9 +97,9 @@ Public MustInherit Class ReportInvoker
             End If
         Catch ex As Exception
             If MyBase.UserInteractive Then
-                RALRIVEL.Common.Utilities.HandleReportException(ex)
+                WIC.Common.Utilities.HandleReportException(ex)
             Else
-                RALRIVEL.Common.Utilities.Rethrow(ex)
+                WIC.Common.Utilities.Rethrow(ex)
             End If
         End Try
     End Sub

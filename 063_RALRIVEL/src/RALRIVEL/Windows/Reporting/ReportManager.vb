@@ -3,7 +3,7 @@ Imports RALRIVEL.Shared.Settings
 Imports RALRIVEL.Shared.Security
 Imports RALRIVEL.Windows.Common
 
-Namespace RALRIVEL.Windows.Reporting
+Namespace WIC.Windows.Reporting
 ''' <summary>
 ''' Static entry point that sends either a report definition or a DataSet plus report file path to a
 ''' printer, a file or the on-screen viewer. Every route goes through the one shared ReportEngine.
@@ -20,7 +20,7 @@ Public Class ReportManager
     ''' File output is always PDF, and since no path is passed the save dialog is shown. Any other
     ''' destination value, Excel included, returns without output.
     ''' </summary>
-    Public Shared Sub SendReport(ByVal reportDefinition As RALRIVEL.Reporting.IReportDefinition, ByVal outputDest As RALRIVEL.Reporting.OutputDestination, ByVal printerType As PrinterType, Optional ByVal paperOrientation As PaperOrientation = PaperOrientation.Default, Optional ByVal duplexValue As DuplexSetting = DuplexSetting.Simplex)
+    Public Shared Sub SendReport(ByVal reportDefinition As WIC.Reporting.IReportDefinition, ByVal outputDest As WIC.Reporting.OutputDestination, ByVal printerType As PrinterType, Optional ByVal paperOrientation As PaperOrientation = PaperOrientation.Default, Optional ByVal duplexValue As DuplexSetting = DuplexSetting.Simplex)
         Select Case outputDest
             Case OutputDestination.Printer
                 SendReportToPrinter(reportDefinition, printerType, 1, paperOrientation, duplexValue)
@@ -37,7 +37,7 @@ Public Class ReportManager
     ''' is configured. Other printer types leave PrinterName and Tray at their PrintSettings
     ''' defaults.
     ''' </summary>
-    Public Shared Sub SendReportToPrinter(ByVal reportDefinition As RALRIVEL.Reporting.IReportDefinition, ByVal printerType As PrinterType, Optional ByVal Copies As Integer = 1, Optional ByVal papertype As PaperOrientation = PaperOrientation.Default, Optional ByVal duplexValue As DuplexSetting = DuplexSetting.Simplex)
+    Public Shared Sub SendReportToPrinter(ByVal reportDefinition As WIC.Reporting.IReportDefinition, Optional ByVal printerType As PrinterType = PrinterType.DefaultLetter, Optional ByVal Copies As Integer = 1, Optional ByVal papertype As PaperOrientation = PaperOrientation.Default, Optional ByVal duplexValue As DuplexSetting = DuplexSetting.Simplex)
         Dim authMngr As New AuthenticationManager
         Dim sm As SettingsManager = New SettingsManager
         Dim us As UserSettings = New UserSettings
@@ -103,7 +103,7 @@ Public Class ReportManager
     ''' report from the DataSet and the report file at path.
     ''' </summary>
     Public Shared Sub SendReportToPrinter(ByVal ds As DataSet, ByVal reportParameters() As ReportParameter, ByVal path As String,
-    ByVal printerType As PrinterType, Optional ByVal Copies As Integer = 1, Optional ByVal papertype As PaperOrientation = PaperOrientation.Default, Optional ByVal duplexValue As DuplexSetting = DuplexSetting.Simplex)
+    Optional ByVal printerType As PrinterType = PrinterType.DefaultLetter, Optional ByVal Copies As Integer = 1, Optional ByVal papertype As PaperOrientation = PaperOrientation.Default, Optional ByVal duplexValue As DuplexSetting = DuplexSetting.Simplex)
         Dim sm As SettingsManager = New SettingsManager
         Dim us As UserSettings = New UserSettings
         Dim printSettings As PrintSettings = New PrintSettings
@@ -193,7 +193,7 @@ Public Class ReportManager
     ''' Here only a Nothing filePath shows the save dialog. An empty string is taken as the
     ''' destination path as it stands.
     ''' </summary>
-    Public Shared Sub SendReportToFile(ByVal reportDefinition As RALRIVEL.Reporting.IReportDefinition, ByVal fileFormat As OutputFileFormat, Optional ByVal filePath As String = Nothing)
+    Public Shared Sub SendReportToFile(ByVal reportDefinition As WIC.Reporting.IReportDefinition, Optional ByVal fileFormat As OutputFileFormat = OutputFileFormat.PDFFile, Optional ByVal filePath As String = Nothing)
 
         Dim fileOutputSettings As IFileOutputSettings = Nothing
         Try
@@ -227,7 +227,7 @@ Public Class ReportManager
     ''' the preview too, even though nothing prints until the user asks. Duplex is always simplex
     ''' here.
     ''' </summary>
-    Public Shared Sub SendReportToViewer(ByVal reportDefinition As RALRIVEL.Reporting.IReportDefinition, ByVal printerType As PrinterType, Optional ByVal Copies As Integer = 1, Optional ByVal papertype As PaperOrientation = PaperOrientation.Default, Optional ByVal hideOptions As Boolean = False)
+    Public Shared Sub SendReportToViewer(ByVal reportDefinition As WIC.Reporting.IReportDefinition, Optional ByVal printerType As PrinterType = PrinterType.DefaultLetter, Optional ByVal Copies As Integer = 1, Optional ByVal papertype As PaperOrientation = PaperOrientation.Default, Optional ByVal hideOptions As Boolean = False)
         ' Each call gets a new viewer form.
         Dim screenViewerSettings As New ScreenViewerSettings(New frmDefaultReportViewer)
 
@@ -263,7 +263,7 @@ Public Class ReportManager
             screenViewerSettings.DuplexSetting = DuplexSetting.Simplex
             reportEngine.CreateReport(reportDefinition, screenViewerSettings, hideOptions)
         Catch ex As Exception
-            RALRIVEL.Common.Utilities.Rethrow(ex)
+            WIC.Common.Utilities.Rethrow(ex)
         Finally
             screenViewerSettings = Nothing
         End Try
@@ -274,7 +274,7 @@ Public Class ReportManager
     ''' Same as the definition overload, but for a DataSet and report file path. reportName is
     ''' handed to the engine unchanged.
     ''' </summary>
-    Public Shared Sub SendReportToViewer(ByVal ds As DataSet, ByVal reportParameters() As ReportParameter, ByVal path As String, ByVal printerType As PrinterType, ByVal reportName As String, Optional ByVal Copies As Integer = 1, Optional ByVal papertype As PaperOrientation = PaperOrientation.Default, Optional ByVal hideOptions As Boolean = False)
+    Public Shared Sub SendReportToViewer(ByVal ds As DataSet, ByVal reportParameters() As ReportParameter, ByVal path As String, Optional ByVal printerType As PrinterType = PrinterType.DefaultLetter, Optional ByVal reportName As String = Nothing, Optional ByVal Copies As Integer = 1, Optional ByVal papertype As PaperOrientation = PaperOrientation.Default, Optional ByVal hideOptions As Boolean = False)
 
         Dim screenViewerSettings As New ScreenViewerSettings(New frmDefaultReportViewer)
 
@@ -324,7 +324,7 @@ Public Class ReportManager
     ''' gives one simplex copy in the definition's orientation. File output is PDF to OutputPath,
     ''' with a prompt when that is Nothing. Excel goes through ExportToExcel, not the report engine.
     ''' </summary>
-    Public Shared Sub CreateReport(ByVal ReportDefinition As RALRIVEL.Reporting.TTXReportDefinition)
+    Public Shared Sub CreateReport(ByVal ReportDefinition As WIC.Reporting.TTXReportDefinition)
         If ReportDefinition Is Nothing Then
             Exit Sub
         End If
@@ -335,7 +335,7 @@ Public Class ReportManager
             Case OutputDestination.File
                 SendReportToFile(ReportDefinition, OutputFileFormat.PDFFile, ReportDefinition.OutputPath)
             Case OutputDestination.Printer
-                SendReportToPrinter(ReportDefinition, PrinterType.DefaultLetter, 1, ReportDefinition.PaperOrientation, RALRIVEL.Reporting.DuplexSetting.Simplex)
+                SendReportToPrinter(ReportDefinition, PrinterType.DefaultLetter, 1, ReportDefinition.PaperOrientation, WIC.Reporting.DuplexSetting.Simplex)
             Case OutputDestination.Excel
                 Dim eap As ExportToExcel = New ExportToExcel
                 eap.SaveAsExcel(ReportDefinition)

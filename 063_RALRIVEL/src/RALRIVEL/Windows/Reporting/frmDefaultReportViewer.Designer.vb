@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Windows.Reporting
+Namespace WIC.Windows.Reporting
 Partial Class frmDefaultReportViewer
     Inherits System.Windows.Forms.Form
 

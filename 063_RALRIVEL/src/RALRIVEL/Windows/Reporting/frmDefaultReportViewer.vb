@@ -1,7 +1,7 @@
 Imports System.drawing.printing
 Imports CrystalDecisions.CrystalReports.Engine
 
-Namespace RALRIVEL.Windows.Reporting
+Namespace WIC.Windows.Reporting
 ''' <summary>
 ''' Modal preview of a Crystal ReportDocument. Its own Print button prints with PrintSettings,
 ''' because the viewer's built-in print button is turned off in the designer.

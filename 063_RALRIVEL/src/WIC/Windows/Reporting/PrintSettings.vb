@@ -103,7 +103,7 @@ Public Class PrintSettings : Inherits OutputSettings : Implements IPrintSettings
         dialog.ShowHelp = False
 
         ' Set default values.
-        dialog.PrinterSettings.Duplex = System.Enum.Parse(GetType(Duplex), m_DuplexSetting.ToString)
+        dialog.PrinterSettings.Duplex = If(m_DuplexSetting = WIC.Reporting.DuplexSetting.Default, Duplex.Default, CType(m_DuplexSetting, Duplex))
         ' Only LetterLandscape turns landscape on. Every other orientation, including Default,
         ' opens the dialog in portrait.
         dialog.PrinterSettings.DefaultPageSettings.Landscape = m_PaperOrientation = WIC.Reporting.PaperOrientation.LetterLandscape

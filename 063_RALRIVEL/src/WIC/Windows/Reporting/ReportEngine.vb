@@ -99,7 +99,7 @@ Public Class ReportEngine
             viewerSettings.Viewer.PrintSettings.Tray = viewerSettings.Tray
             viewerSettings.Viewer.DisplayReport(report, True)
         Catch e As Exception
-            Utilities.Rethrow(e)
+            WIC.Common.Utilities.Rethrow(e)
         Finally
             report.Dispose()
         End Try

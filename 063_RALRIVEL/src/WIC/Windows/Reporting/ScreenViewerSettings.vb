@@ -110,7 +110,7 @@ Public Class ScreenViewerSettings : Inherits OutputSettings : Implements IScreen
         dialog.ShowHelp = False
 
         ' Set default values.
-        dialog.PrinterSettings.Duplex = System.Enum.Parse(GetType(Duplex), m_DuplexSetting.ToString)
+        dialog.PrinterSettings.Duplex = If(m_DuplexSetting = WIC.Reporting.DuplexSetting.Default, Duplex.Default, CType(m_DuplexSetting, Duplex))
         ' Only LetterLandscape shows as landscape in the dialog.
         dialog.PrinterSettings.DefaultPageSettings.Landscape = m_PaperOrientation = WIC.Reporting.PaperOrientation.LetterLandscape
         dialog.PrinterSettings.PrinterName = m_PrinterName
