@@ -3,9 +3,9 @@ Imports RALRIVEL.Calendar.Mapping
 Imports System.Text
 Imports RALRIVEL.LocalCache
 
-Namespace RALRIVEL.Calendar
+Namespace WIC.Calendar
 Partial Public Class CalendarManager
-    Inherits RALRIVEL.Common.BusinessManagerBase
+    Inherits WIC.Common.BusinessManagerBase
 
 #Region "Class Enrollment"
 
@@ -318,7 +318,7 @@ Partial Public Class CalendarManager
 
                 With enrollmentRecord
                     .ClassScheduleId = newClassScheduleId
-                    .StateRalrivelId = stateRalrivelId
+                    .StateWicId = stateRalrivelId
                     .HouseholdId = householdId
                     If (isQueued) Then
                         .IsQueuedNotice = True
@@ -375,7 +375,7 @@ Partial Public Class CalendarManager
                 .Save(scheduleRecord)
 
                 With enrollmentRecord
-                    .StateRalrivelId = stateRalrivelId
+                    .StateWicId = stateRalrivelId
                     .ClassScheduleId = classScheduleId
                     .HouseholdId = householdId
                     If (isQueued) Then
@@ -442,7 +442,7 @@ Partial Public Class CalendarManager
         Dim appt As New Appointment
         Dim apptIds As New ArrayList
         Dim savedAppt As Appointment = New Appointment
-        Dim memInfo As New RALRIVEL.Participant.Member
+        Dim memInfo As New WIC.Participant.Member
         Dim returning As AppointmentListItem
 
         Try
@@ -451,7 +451,7 @@ Partial Public Class CalendarManager
             End If
             If (appointment.AppointmentId = 0) Then
                 DBHelper.Save(appointment)
-                memInfo.StateRalrivelId = appointment.StateRalrivelId
+                memInfo.StateWicId = appointment.StateWicId
                 DBHelper.Load(memInfo)
                 memInfo.PreScreeningComments = appointment.Comments
                 DBHelper.Save(memInfo)
@@ -471,7 +471,7 @@ Partial Public Class CalendarManager
                     .IsNoticeQueued = appointment.IsNoticeQueued
                     .ResourceColumn = appointment.ResourceColumn
                     .ResourceId = appointment.ResourceId
-                    .StateRalrivelId = appointment.StateRalrivelId
+                    .StateWicId = appointment.StateWicId
                     .WasApptKept = appointment.WasApptKept
                     .FollowUpComments = appointment.FollowUpComments
                     .Comments = appointment.Comments
@@ -482,7 +482,7 @@ Partial Public Class CalendarManager
                 End With
 
                 DBHelper.Save(appt)
-                memInfo.StateRalrivelId = appointment.StateRalrivelId
+                memInfo.StateWicId = appointment.StateWicId
                 DBHelper.Load(memInfo)
                 memInfo.PreScreeningComments = appointment.Comments
                 DBHelper.Save(memInfo)

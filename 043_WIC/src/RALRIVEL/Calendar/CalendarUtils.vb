@@ -5,7 +5,7 @@ Imports RALRIVEL.Security
 Imports RALRIVEL.LocalCache
 
 
-Namespace RALRIVEL.Calendar
+Namespace WIC.Calendar
 	''' <summary>
 	''' Shared date checks for placing recurring classes on the chosen weekdays, weeks of the month
 	''' and business hours.
@@ -81,7 +81,7 @@ Namespace RALRIVEL.Calendar
 		Public Shared Function IsValidBusinessHourRange(ByVal businesshours As BusinessHours, ByVal startTime As String, ByVal endTime As String) As Boolean
 			Dim BusinessHoursOK As Boolean = False
 			For Each hour As BusinessHour In businesshours
-				If CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(hour.StartTime)) <= CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(startTime)) And CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(hour.EndTime)) >= CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(endTime)) Then
+				If CDate(WIC.Common.Utilities.ConvertStringToTime(hour.StartTime)) <= CDate(WIC.Common.Utilities.ConvertStringToTime(startTime)) And CDate(WIC.Common.Utilities.ConvertStringToTime(hour.EndTime)) >= CDate(WIC.Common.Utilities.ConvertStringToTime(endTime)) Then
 					BusinessHoursOK = True
 					Exit For
 				End If

@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Calendar.Mapping
 
 
-Namespace RALRIVEL.Calendar
+Namespace WIC.Calendar
 
     ''' <summary>
     ''' One attendance row: a member's enrollment in a class at a clinic, with the class, topic and
@@ -140,13 +140,13 @@ Namespace RALRIVEL.Calendar
 		End Property
 
 
-		Private mStateRalrivelId As String
-		Public Property StateRalrivelId() As String
+		Private mStateWicId As String
+		Public Property StateWicId() As String
 			Get
-				Return mStateRalrivelId
+				Return mStateWicId
 			End Get
 			Set(ByVal Value As String)
-				mStateRalrivelId = Value
+				mStateWicId = Value
 			End Set
 		End Property
 
@@ -200,7 +200,7 @@ Namespace RALRIVEL.Calendar
 			mTopic = ""
 			mAppointmentResourceId = 0
 			mResourceName = ""
-			mStateRalrivelId = ""
+			mStateWicId = ""
 			mMemberName = ""
 			mEnrollmentKept = ""
 

@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Calendar.Mapping
 
 
-Namespace RALRIVEL.Calendar
+Namespace WIC.Calendar
 
 	''' <summary>
 	''' One member's enrollment in one class schedule, with flags for notices, attendance, follow-up
@@ -24,13 +24,13 @@ Namespace RALRIVEL.Calendar
 			End Set
 		End Property			
 
-		Private mStateRalrivelId As String
-		Public Property StateRalrivelId As String
+		Private mStateWicId As String
+		Public Property StateWicId As String
 			Get
-				Return mStateRalrivelId
+				Return mStateWicId
 			End Get
 			Set(ByVal Value As String)
-				mStateRalrivelId = Value
+				mStateWicId = Value
 			End Set
 		End Property			
 
@@ -227,7 +227,7 @@ Namespace RALRIVEL.Calendar
             Me.FieldValues.Load(FieldMappings)
 
             mEnrollmentId = 0
-            mStateRalrivelId = ""
+            mStateWicId = ""
             mClassScheduleId = 0
             mHouseholdId = ""
             mIsQueuedNotice = False

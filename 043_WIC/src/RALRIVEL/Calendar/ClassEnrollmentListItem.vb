@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Calendar.Mapping
 
 
-Namespace RALRIVEL.Calendar
+Namespace WIC.Calendar
 
 	''' <summary>
 	''' One enrolled member in a class list, with name, household, category and telephone.
@@ -72,13 +72,13 @@ Namespace RALRIVEL.Calendar
 			End Set
 		End Property
 
-		Private mStateRalrivelId As String
-		Public Property StateRalrivelId As String
+		Private mStateWicId As String
+		Public Property StateWicId As String
 			Get
-				Return mStateRalrivelId
+				Return mStateWicId
 			End Get
 			Set(ByVal Value As String)
-				mStateRalrivelId = Value
+				mStateWicId = Value
 			End Set
 		End Property
 
@@ -93,13 +93,13 @@ Namespace RALRIVEL.Calendar
 		End Property
 
 
-		Private mRalrivelCategory As String
-		Public Property RalrivelCategory As String
+		Private mWicCategory As String
+		Public Property WicCategory As String
 			Get
-				Return mRalrivelCategory
+				Return mWicCategory
 			End Get
 			Set(ByVal Value As String)
-				mRalrivelCategory = Value
+				mWicCategory = Value
 			End Set
 		End Property
 
@@ -130,9 +130,9 @@ Namespace RALRIVEL.Calendar
             mLastName = ""
             mFirstName = ""
             mClientName = ""
-			mStateRalrivelId = ""
+			mStateWicId = ""
 			mHouseholdId = ""
-			mRalrivelCategory = ""
+			mWicCategory = ""
 			mTelephone = ""
 
 		End Sub

@@ -3,7 +3,7 @@ Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Calendar.Mapping
 
-Namespace RALRIVEL.Calendar
+Namespace WIC.Calendar
 
 	''' <summary>
 	''' One report row: grantee, agency and service site, then the class session and one enrolled
@@ -158,13 +158,13 @@ Namespace RALRIVEL.Calendar
 			End Set
 		End Property
 
-		Private mStateRalrivelId As String
-		Public Property StateRalrivelId() As String
+		Private mStateWicId As String
+		Public Property StateWicId() As String
 			Get
-				Return mStateRalrivelId
+				Return mStateWicId
 			End Get
 			Set(ByVal Value As String)
-				mStateRalrivelId = Value
+				mStateWicId = Value
 			End Set
 		End Property
 
@@ -198,13 +198,13 @@ Namespace RALRIVEL.Calendar
 			End Set
 		End Property
 
-		Private mRalrivelStatus As String
-		Public Property RalrivelStatus() As String
+		Private mWicStatus As String
+		Public Property WicStatus() As String
 			Get
-				Return mRalrivelStatus
+				Return mWicStatus
 			End Get
 			Set(ByVal Value As String)
-				mRalrivelStatus = Value
+				mWicStatus = Value
 			End Set
 		End Property
 
@@ -235,14 +235,14 @@ Namespace RALRIVEL.Calendar
         ''' </summary>
         Public ReadOnly Property FullName() As String
             Get
-                Return RALRIVEL.Common.Utilities.FormatPersonName(FirstName, Nothing, LastName)
+                Return WIC.Common.Utilities.FormatPersonName(FirstName, Nothing, LastName)
             End Get
         End Property
         Public ReadOnly Property FormattedTelephone1() As String
             Get
                 ' Concatenating with String.Empty turns a Nothing number into an empty string, so
                 ' FormatPhone never receives Nothing.
-                Return RALRIVEL.Common.Utilities.FormatPhone(String.Empty + Telephone1)
+                Return WIC.Common.Utilities.FormatPhone(String.Empty + Telephone1)
             End Get
         End Property
 
@@ -251,7 +251,7 @@ Namespace RALRIVEL.Calendar
         ''' </summary>
         Public ReadOnly Property FormattedTelephone2() As String
             Get
-                Return RALRIVEL.Common.Utilities.FormatPhone(String.Empty + Telephone2)
+                Return WIC.Common.Utilities.FormatPhone(String.Empty + Telephone2)
             End Get
         End Property
 
@@ -324,11 +324,11 @@ Namespace RALRIVEL.Calendar
             mClassTopic = String.Empty
             mClassLanguage = String.Empty
             mHouseHoldId = String.Empty
-            mStateRalrivelId = String.Empty
+            mStateWicId = String.Empty
             mLastName = String.Empty
             mFirstName = String.Empty
             mMiddleName = String.Empty
-            mRalrivelStatus = String.Empty
+            mWicStatus = String.Empty
             mTelephone1 = String.Empty
             mTelephone2 = String.Empty
             mClassStart = Date.MinValue

@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Calendar.Mapping
 
 
-Namespace RALRIVEL.Calendar
+Namespace WIC.Calendar
 
     ''' <summary>
     ''' One scheduled class session at a clinic, with its resource, class type, date, time,

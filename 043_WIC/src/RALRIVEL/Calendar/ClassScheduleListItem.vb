@@ -4,23 +4,30 @@ Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Calendar.Mapping
 
 
-Namespace RALRIVEL.Calendar
+Namespace WIC.Calendar
 
 	''' <summary>
 	''' One row joining a class schedule with a member's enrollment in it, for listing a member's
 	''' classes.
 	''' </summary>
 	Public Class ClassScheduleListItem : Inherits BusinessObject
+		Public Const AgencyIdPropertyName As String = "AgencyId"
+		Public Const ClinicIdPropertyName As String = "ClinicId"
+		Public Const ClassDatePropertyName As String = "ClassDate"
+		Public Const HouseholdIdPropertyName As String = "HouseholdId"
+		Public Const EnrollmentIdPropertyName As String = "EnrollmentId"
+		Public Const AppointmentResourceIdPropertyName As String = "AppointmentResourceId"
+		Public Const ClassTypeIdPropertyName As String = "ClassTypeId"
 
 		#Region "Public Properties"
 
-		Private mStateRalrivelId As String
-		Public Property StateRalrivelId As String
+		Private mStateWicId As String
+		Public Property StateWicId As String
 			Get
-				Return mStateRalrivelId
+				Return mStateWicId
 			End Get
 			Set(ByVal value As String)
-				mStateRalrivelId = value
+				mStateWicId = value
 			End Set
 		End Property			
 
@@ -258,7 +265,7 @@ Namespace RALRIVEL.Calendar
             mDuration = 0
             mSeatAvailable = 0
             mSeatsFilled = 0
-            mStateRalrivelId = ""
+            mStateWicId = ""
             mLanguagePreferred = ""
 
         End Sub

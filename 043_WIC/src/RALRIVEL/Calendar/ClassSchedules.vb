@@ -1,7 +1,7 @@
 Imports System
 Imports DRALENIA.BPDS
 
-Namespace RALRIVEL.Calendar
+Namespace WIC.Calendar
 
 
     '''--- OBJECT SUMMARY ---------------------------------------------------

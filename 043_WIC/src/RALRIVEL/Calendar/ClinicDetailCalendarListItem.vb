@@ -4,7 +4,7 @@ Imports DRALENIA.BPDS.Base
 Imports RALRIVEL.Calendar.Mapping
 
 
-Namespace RALRIVEL.Calendar
+Namespace WIC.Calendar
 
     ''' <summary>
     ''' One calendar entry for a clinic class: date, start and end time, class type and topic, plus

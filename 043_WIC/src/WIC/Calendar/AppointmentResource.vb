@@ -10,6 +10,8 @@ Namespace WIC.Calendar
     ''' </summary>
     Public Class AppointmentResource
         Inherits BusinessObject
+        Public Const AgencyIdPropertyName As String = "AgencyId"
+        Public Const SortOrderPropertyName As String = "SortOrder"
 
         Private mAppointmentResourceId As Integer
         Private mAgencyId As String

@@ -9,6 +9,7 @@ Namespace WIC.Calendar
     ''' </summary>
     Public Class AppointmentType
         Inherits BusinessObject
+        Public Const AgencyIdPropertyName As String = "AgencyId"
 
         Private mAppointmentTypeId As Integer
         Private mAgencyId As String

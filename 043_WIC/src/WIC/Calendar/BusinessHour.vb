@@ -11,6 +11,9 @@ Namespace WIC.Calendar
     ''' </summary>
     Public Class BusinessHour
         Inherits BusinessObject
+        Public Const AgencyIdPropertyName As String = "AgencyId"
+        Public Const ClinicIdPropertyName As String = "ClinicId"
+        Public Const BusinessDatePropertyName As String = "BusinessDate"
 
         Private mAgencyId As String
         Private mClinicId As String

@@ -93,8 +93,8 @@ Partial Public Class CalendarManager
         Dim filters As New DataAccess.Filters
 
         Try
-            filters.Add(New DataAccess.Filter("AppointmentId", DataAccess.OperatorType.[And], appointmentId), DataAccess.ComparerType.NotEqual)
-            filters.Add(New DataAccess.Filter("ResourceId", DataAccess.OperatorType.[And], appointmentResourceId), DataAccess.ComparerType.NotEqual)
+            filters.Add(New DataAccess.Filter("AppointmentId", DataAccess.OperatorType.NotEqual, appointmentId), DataAccess.ComparerType.And)
+            filters.Add(New DataAccess.Filter("ResourceId", DataAccess.OperatorType.NotEqual, appointmentResourceId), DataAccess.ComparerType.And)
             DBHelper.Search(Mapping.AppointmentMapping.GetMappings, appointments, filters)
             ' True when at least one appointment row matches both NotEqual filters.
             If appointments.Count > 0 Then

@@ -474,10 +474,10 @@ Partial Public Class CalendarManager
     Dim filters As New Filters
 
     Try
-      filters.Add(New Filter(FamilyScheduleListItem.AgencyIdPropertyName, OperatorType.Equal, agencyId), ComparerType.And_)
-      filters.Add(New Filter(FamilyScheduleListItem.ClinicIdPropertyName, OperatorType.Equal, clinicId), ComparerType.And_)
-      filters.Add(New Filter(FamilyScheduleListItem.ScheduleDatePropertyName, OperatorType.Greater_Than_Equal_To, startDate), ComparerType.And_)
-      filters.Add(New Filter(FamilyScheduleListItem.ScheduleDatePropertyName, OperatorType.Less_Than_Equal_To, endDate), ComparerType.And_)
+      filters.Add(New Filter(ScheduleListItem.AgencyIdPropertyName, OperatorType.Equal, agencyId), ComparerType.And_)
+      filters.Add(New Filter(ScheduleListItem.ClinicIdPropertyName, OperatorType.Equal, clinicId), ComparerType.And_)
+      filters.Add(New Filter(ScheduleListItem.ScheduleDatePropertyName, OperatorType.Greater_Than_Equal_To, startDate), ComparerType.And_)
+      filters.Add(New Filter(ScheduleListItem.ScheduleDatePropertyName, OperatorType.Less_Than_Equal_To, endDate), ComparerType.And_)
 
       sQuery.Append(BuildApptQueryPart1())
       ' Single quotes are doubled so agency and clinic ids stay inside their literals.
@@ -645,9 +645,9 @@ Partial Public Class CalendarManager
       DBHelper.Search(MissedappointmentsMapping.GetMappings, returnBOC, filters)
       ' The sort happens in memory after the search, by appointment date.
       If sortAscending Then
-        returnBOC.Sort(Appointment.AppointmentDatePropertyName, SortDirection.ASC)
+        returnBOC.Sort(AppointmentListItem.AppointmentDatePropertyName, SortDirection.ASC)
       Else
-        returnBOC.Sort(Appointment.AppointmentDatePropertyName, SortDirection.DESC)
+        returnBOC.Sort(AppointmentListItem.AppointmentDatePropertyName, SortDirection.DESC)
       End If
       For Each E As AppointmentListItem In returnBOC
         ' ZIPs are formatted after sorting, so formatting never changes the order.

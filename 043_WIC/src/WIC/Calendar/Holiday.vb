@@ -8,6 +8,9 @@ Namespace WIC.Calendar
     Public Class Holiday
 
         Inherits DRALENIA.BPDS.BusinessObject
+        Public Const AgencyIdPropertyName As String = "AgencyId"
+        Public Const ClinicIdPropertyName As String = "ClinicId"
+        Public Const HolidayDatePropertyName As String = "HolidayDate"
 
 #Region " Public Properties "
 

@@ -12,6 +12,9 @@ Namespace WIC.Calendar
     ''' </summary>
     Public Class ResourceSchedule
         Inherits BusinessObject
+        Public Const AgencyIdPropertyName As String = "AgencyId"
+        Public Const ClinicIdPropertyName As String = "ClinicId"
+        Public Const AvailabilityDatePropertyName As String = "AvailabilityDate"
 
 #Region "Fields"
         Private mAgencyId As String

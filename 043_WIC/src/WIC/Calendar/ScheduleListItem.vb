@@ -8,6 +8,9 @@ Namespace WIC.Calendar
 ''' </summary>
 Public Class ScheduleListItem
     Inherits BusinessObject
+    Public Const AgencyIdPropertyName As String = "AgencyId"
+    Public Const ClinicIdPropertyName As String = "ClinicId"
+    Public Const ScheduleDatePropertyName As String = "Date"
 #Region " Attributes "
 
     Private mAgencyId As String

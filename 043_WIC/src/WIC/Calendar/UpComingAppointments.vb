@@ -32,7 +32,7 @@ Public Class UpComingAppointments
             ' Wrapping gives every id a comma on both sides, so "A1,B2" becomes ",A1,B2,". The
             ' 200-character size of the @Clinic parameter includes these two added commas.
             clinicIds = "," & clinicIds & ","
-            cmd = New SqlCommand("uspUpComingAppointments_Select", DatabaseConnection)
+            cmd = New SqlCommand("uspUpComingAppointments_Select", DBHelper.DatabaseConnection)
             cmd.Parameters.Add("@AgencyId", SqlDbType.VarChar, 6).Value = agencyId
             ' SqlDbType.Date sends only the date part, so any time of day in startDate or endDate
             ' is ignored.
@@ -53,8 +53,8 @@ Public Class UpComingAppointments
         Finally
             ' Closes the shared connection after both success and failure, so it is never left
             ' open after this call.
-            If DatabaseConnection IsNot Nothing AndAlso DatabaseConnection.State = ConnectionState.Open Then
-                DatabaseConnection.Close()
+            If DBHelper.DatabaseConnection IsNot Nothing AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
             End If
         End Try
 
