@@ -11,7 +11,7 @@ Public Class ASCIIBaseExportFile
 #Region " class fields "
 
     ' Private fields
-    Private mQueryAdapter As SqlDbAdapter
+    Private mQueryAdapter As DRALENIA.BPDS.DataAccess.DBHelper
 
 #End Region
 
@@ -22,13 +22,13 @@ Public Class ASCIIBaseExportFile
     ''' </summary>
     ''' <value></value>
     ''' <remarks></remarks>
-    Protected Property QueryAdapter() As SqlDbAdapter
+    Protected Property QueryAdapter() As DRALENIA.BPDS.DataAccess.DBHelper
         Get
             ' This class never assigns the adapter. It stays Nothing until a caller sets it,
             ' so reading it first returns Nothing.
             Return mQueryAdapter
         End Get
-        Set(ByVal value As SqlDbAdapter)
+        Set(ByVal value As DRALENIA.BPDS.DataAccess.DBHelper)
             mQueryAdapter = value
         End Set
     End Property

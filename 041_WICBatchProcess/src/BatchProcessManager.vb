@@ -2218,7 +2218,7 @@ Public Class BatchProcessManager
         Dim aParticipantManager As New WIC.Participant.ParticipantManager()
         Dim aFoodPrescription As WIC.FoodInstruments.FoodPrescription
         Dim Member As Member
-        Dim aCertification As Certification
+        Dim aCertification As WIC.Participant.Certification
         Dim currentMember As Boolean
 
         Try
@@ -2237,7 +2237,7 @@ Public Class BatchProcessManager
                 If Member.HasValidCertification AndAlso Member.CertDueDate > Member.DateOfBirth Then
                     'Look for any current food prescriptions so that we can update the IsCurrent member value which will determine where
                     ' and how the new member record is created. 
-                    aCertification = New Certification
+                    aCertification = New WIC.Participant.Certification
                     aCertification.CertificationId = Member.CertificationId
                     Me.DBHelper.Load(aCertification)
                     ' Compares against the local date (Today), not the database system date.

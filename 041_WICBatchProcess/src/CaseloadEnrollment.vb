@@ -420,7 +420,7 @@ Public Class CaseloadEnrollment
 
 		Dim sbInsert As New System.Text.StringBuilder
 
-		ds = ExecuteDataSet(SQLText.ToString)
+		ds = DBHelper.ExecuteDataSet(SQLText.ToString)
 
 		Try
 
@@ -651,7 +651,7 @@ Public Class CaseloadEnrollment
 				sbInsert = sbInsert.Replace("[CreateDTTM]", DateTime.Now.ToString(DateFormat))
 				sbInsert = sbInsert.Replace("[StateWicId]", SqlValue(IsNull(drv("StateWicId"))))
 
-				ExecuteNonQuery(sbInsert.ToString)
+				DBHelper.ExecuteNonQuery(sbInsert.ToString)
 
 			Next
 
@@ -664,8 +664,8 @@ Public Class CaseloadEnrollment
 			' A connection taking part in a transaction stays open. Otherwise it is closed
 			' after the batch, including when a statement failed and the error is being
 			' rethrown.
-			If Not inTransaction AndAlso DatabaseConnection.State = ConnectionState.Open Then
-				DatabaseConnection.Close()
+			If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+				DBHelper.DatabaseConnection.Close()
 			End If
 
 		End Try
@@ -694,13 +694,13 @@ Public Class CaseloadEnrollment
 			' then month, e.g. 202312 < 202401.
 			Dim sql As String = "DELETE FROM CASELOADCOUNTENROLLMENT WHERE ParticipationCYM >=" & CloseoutMonthYear.ToString() & " AND PROCESSNBR <> " & mProcessNumber
 
-			ExecuteNonQuery(sql)
+			DBHelper.ExecuteNonQuery(sql)
 
 		Catch ex As Exception
 			Rethrow(ex)
 		Finally
-			If Not inTransaction AndAlso DatabaseConnection.State = ConnectionState.Open Then
-				DatabaseConnection.Close()
+			If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+				DBHelper.DatabaseConnection.Close()
 			End If
 		End Try
 	End Sub

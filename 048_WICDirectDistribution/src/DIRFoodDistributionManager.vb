@@ -206,7 +206,7 @@ Public Class DIRFoodDistributionManager
             ' Any failure, including a bad date string, triggers the helper's rollback and is then
             ' rethrown.
             DBUtil.Rollback(DBHelper)
-            Utilities.Rethrow(ex)
+            Common.Utilities.Rethrow(ex)
         Finally
             ' Runs on both success and failure, so the connection is closed after every load.
             DBUtil.Close(DBHelper)

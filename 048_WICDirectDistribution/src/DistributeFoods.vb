@@ -11,7 +11,7 @@ Public Class DistributeFoods
     ''' </summary>
     Public Default ReadOnly Property Item(ByVal index As Integer) As DistributeFood
         Get
-            Return CType(MyBase.itemInternal(index), DistributeFood)
+            Return CType(MyBase.Item(index), DistributeFood)
         End Get
     End Property
 #End Region

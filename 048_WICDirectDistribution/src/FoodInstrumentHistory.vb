@@ -16,7 +16,7 @@ Public Class FoodInstrumentHistory
     ''' <summary>
     ''' Search entry point used by GetLocationName for the first, inventory-table lookup.
     ''' </summary>
-    Private mInventoryLocations As New Inventory.InventoryLocations
+    Private mInventoryLocations As New WIC.Inventory.InventoryLocations
 
     Public Property [DataSet]() As dsFoodInstrumentHistory
         Get
@@ -288,7 +288,7 @@ Public Class FoodInstrumentHistory
     '
     Private Function GetLocationName(ByVal locationId As Integer) As String
         Dim Filters As DataAccess.Filters = New DataAccess.Filters
-        Dim mInventoryLocation As Inventory.InventoryLocation
+        Dim mInventoryLocation As WIC.Inventory.InventoryLocation
         Dim mResults As WIC.Inventory.InventoryLocations
 
 
@@ -303,8 +303,8 @@ Public Class FoodInstrumentHistory
         'Default null string
         Dim locationName As String
 
-        mInventoryLocation = New Inventory.InventoryLocation
-        mResults = New Inventory.InventoryLocations
+        mInventoryLocation = New WIC.Inventory.InventoryLocation
+        mResults = New WIC.Inventory.InventoryLocations
 
 
         locationName = String.Empty

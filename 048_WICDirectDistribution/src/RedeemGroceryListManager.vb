@@ -102,7 +102,7 @@ Public Class RedeemGroceryListManager
         Dim oGroceryManager As New RedeemGroceryListManager
         Dim DirectDistributionTrans As New DirectDistributionTrans()
         Dim DirectDistributionTransItem As New DirectDistributionTransItem()
-        Dim InventoryConsigned As New Inventory.InventoryConsigned()
+        Dim InventoryConsigned As New WIC.Inventory.InventoryConsigned()
         Dim FoodInstrument As New FoodInstruments.FoodInstrument()
 
 

@@ -460,7 +460,7 @@ Public Class RedeemedFoodItems
                     ' use for new row below
                     cmdText = "Declare @Redeemeditemid int; " _
                      & " Exec dbo.GetNextFoodInstrumentRedeemeditemid '" _
-                     & Utilities.GetMachineId _
+                     & Common.Utilities.GetMachineId _
                      & "', @Redeemeditemid output; select @Redeemeditemid"
                     al.Add(DBHelper.ExecuteScalar(cmdText))
                 End If
@@ -587,8 +587,8 @@ Public Class RedeemedFoodItems
                                     & "  VALUES   " _
                                     & "('" & ActiveUpc.UPC & "','" _
                                     & stateCd _
-                                    & "'," & Utilities.SQLFormat(ActiveUpc.UpcDescription, True) _
-                                    & ",    " & Utilities.SQLFormat(ActiveUpc.UOM, True) _
+                                    & "'," & Common.Utilities.SQLFormat(ActiveUpc.UpcDescription, True) _
+                                    & ",    " & Common.Utilities.SQLFormat(ActiveUpc.UOM, True) _
                                     & "," & ActiveUpc.PackageSize _
                                     & "," & ActiveUpc.PackageQty _
                                     & ",    'Y'" _

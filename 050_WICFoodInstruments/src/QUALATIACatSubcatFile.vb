@@ -151,4 +151,25 @@ Public Class QUALATIACatSubcatFile
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Fills the file's rows from the stored procedure GetQUALATIACatSubcatExportList, as the vendor export file does: only the rows changed
+    ''' since the last transmission when changesOnly is set. The user id of the run (BATCHUSER when none) signs the file.
+    ''' </summary>
+    Public Sub LoadCatSubcatFile(ByVal changesOnly As Boolean)
+        mUserID = System.Threading.Thread.CurrentPrincipal.Identity.Name
+        If mUserID.Trim.Length = 0 Then mUserID = "BATCHUSER"
+        Dim command As New SqlClient.SqlCommand("GetQUALATIACatSubcatExportList", DirectCast(DBHelper.DatabaseConnection, SqlClient.SqlConnection), DirectCast(DBHelper.Transaction, SqlClient.SqlTransaction))
+        command.CommandType = CommandType.StoredProcedure
+        command.Parameters.AddWithValue("@ChangesOnly", If(changesOnly, "Y", "N"))
+        Try
+            Using adapter As New SqlClient.SqlDataAdapter(command)
+                adapter.Fill(ds.CatSubcatFile)
+            End Using
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Sub
+
 End Class

@@ -466,6 +466,7 @@ Public Class Dictionary
         csApplicationArea = dcApplicationAreaCode
         BloodWorkExcp = dcReasonBloodworkNotCollected
         WICStatus = dcStatus
+        FoodInstrumentBankExceptionReason = dcBankExceptionReason
     End Enum
 
     Private Shared m_ReferenceDictionary As DataView

@@ -266,6 +266,14 @@ Public Class LocalReferenceData
         LengthWeightAges = LengthWeightAge
         LegalMunicipalities = LegalMunicipality
         IntrauterineWeights = IntrauterineWeight
+        tBmiAge = BmiAge
+        tLengthWeightAge = LengthWeightAge
+        tPrematureLengthWeightAge = PrematureLengthWeightAge
+        tPrenatalWeightGain = PrenatalWeightGain
+        tWeightLength = WeightLength
+        tWHOWtAge = WHOWtAge
+        tWHOLgthAge = WHOLgthAge
+        tWHOWeightLength = WHOWeightLength
     End Enum
 
     Private mDataPath As String

@@ -60,7 +60,7 @@ Namespace Mapping
                                       0, _
                                       FieldMapping.FieldTypeEnum.CreateDate))
 
-                .Add(New FieldMapping("CreateDate", _
+                .Add(New FieldMapping("ModifyUser", _
                                       "MODIFYUSERID", _
                                       False, _
                                       "String", _

@@ -26,7 +26,7 @@ Namespace Mapping
                 .Function = "GetNextRedeemedHeldRecieptId"
                 ' The machine id is read once per GetMappings call and passed to the database
                 ' function, so ids are issued per machine.
-                .Parameters.Add("MachineId", Utilities.GetMachineId())
+                .Parameters.Add("MachineId", Common.Utilities.GetMachineId())
                 ' This is sent empty. The generated value comes back through OutputPropertyName.
                 .Parameters.Add("RedeemedHeldRecieptId", "")
                 ' The generator runs on insert only, so updates keep the existing id.

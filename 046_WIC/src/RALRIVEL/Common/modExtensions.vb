@@ -1,7 +1,7 @@
 Namespace WIC.Common
 Public Module modExtensions
     ''' <summary>returns mm/dd/yyyy</summary>
-    Public Function ToStringCVS(ByVal dt As DateTime) As String
+    <System.Runtime.CompilerServices.Extension()> Public Function ToStringCVS(ByVal dt As DateTime) As String
         ' A "/" in a custom format is replaced by the current culture's date separator.
         Return dt.ToString("MM/dd/yyyy")
     End Function

@@ -121,6 +121,7 @@ Public Enum SQLDBTypeEnum
     Float = ftDouble
     [Integer] = ftInteger
     Int = ftInteger
+    vbint = ftInteger
 End Enum
 
 Public Enum StateOfficeReportEnum
@@ -286,6 +287,9 @@ Public Enum CrystalReportTypeEnum
     SO_BreastfeedingInitiationReport
     Clinic_NoShowAppointment
 
+FoodCenterDistribution = DD_FoodCenterFoodDistributionReport
+AgencyFoodDistribution = DD_AgencyFoodDistributionReport
+StateFoodDistribution = DD_StateFoodDistributionReport
 End Enum
 
 Public Enum SqlExceptionNumberEnum

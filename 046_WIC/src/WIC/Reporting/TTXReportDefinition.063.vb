@@ -107,6 +107,27 @@ Namespace WIC.Reporting
             End Get
         End Property
 
+        ''' <summary>The report's columns in the order of its table mapping (the TTX field names), for DBUtil.SetOrdinals.</summary>
+        Public Function GetColumnOrdinals() As String()
+            If mTTXTableMapping Is Nothing OrElse mTTXTableMapping.TTXFieldMappings Is Nothing Then Return New String() {}
+            Return mTTXTableMapping.TTXFieldMappings.Select(Function(field) field.TTXFieldName).ToArray()
+        End Function
+
+        ''' <summary>
+        ''' The parameters every report takes from its definition: RPTID, RPTHEADING (the state's name), RPTNAME,
+        ''' RPTPERIOD and USERNAME, and RPTSUBNAME when includeSubName is set.
+        ''' </summary>
+        Public Function GetDefaultCrystalParameters(ByVal includeSubName As Boolean) As List(Of ReportParameter)
+            Dim parameters As New List(Of ReportParameter)
+            parameters.Add(New ReportParameter("RPTID", ID))
+            parameters.Add(New ReportParameter("RPTHEADING", StateName))
+            parameters.Add(New ReportParameter("RPTNAME", Name))
+            parameters.Add(New ReportParameter("RPTPERIOD", Period))
+            parameters.Add(New ReportParameter("USERNAME", UserName))
+            If includeSubName Then parameters.Add(New ReportParameter("RPTSUBNAME", SubName))
+            Return parameters
+        End Function
+
     End Class
 
 End Namespace

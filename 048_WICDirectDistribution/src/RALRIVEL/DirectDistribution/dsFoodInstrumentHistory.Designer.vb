@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports WIC.DirectDistribution
-Namespace Global.RALRIVEL.DirectDistribution
+Namespace Global.WIC.DirectDistribution
 '''<summary>
 '''Represents a strongly typed in-memory cache of data.
 '''</summary>
