@@ -919,6 +919,12 @@ Public Class VelvirexServicesAgent
         SearchExternalSystemDCN
         SearchExternalSystemSSN
         SearchExternalSystem
+        DetermineSDUP_DCN = SearchExternalSystemDCN
+        DetermineSDUP_SSN = SearchExternalSystemSSN
+        DetermineSDUP_Name = DetermineSDUP
+        InsertParticipant = InsertNewParticipantAndReturnDCN
+        DetermineAutomaticUpdates = GetAutomaticExternalUpdateData
+        AutomaticExternalUpdates = IsExternalSystemAvailable
     End Enum
 
 

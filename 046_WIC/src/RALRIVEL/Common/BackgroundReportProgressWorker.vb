@@ -15,6 +15,10 @@ Public Class BackgroundReportProgressWorker
         SavingPDFFile
         OutputMessage = SavingExcelData
         OutputAction = SavingExcelFile
+        ExecutingStoredProc = GetReportData
+        GeneratingReport = GetReportData
+        LoadingDataFromDatabase = GetReportData
+        BuildingReportData = GetReportSummaryData
     End Enum
 
     Public Sub New()
