@@ -23,6 +23,92 @@ Public Class InfantFormulaIssuedByAge
         mDS = InfantFormulaIssuedByAgeDataset
     End Sub
 
+    ''' <summary>
+    ''' Adds one InfantFormulaIssuedByAge row for the participation month (yyyymm) to the dataset:
+    ''' for each age band the number of infants (WIC status I) whose benefit sets of that month carry
+    ''' an unvoided instrument with contract (Contact..), non-contract (NonContact..) or
+    ''' medical/special (Medical..) formula; an infant counts once per formula kind and band. The
+    ''' age is in whole months on the first day of the month: band 01 is under one month, 12 is one
+    ''' month up to two, ... 1112 eleven up to twelve, 1212 twelve or more. By Clinic the sets of the
+    ''' agency's clinic are counted and the row carries both ids and names, by Agency those of the
+    ''' agency with its id and name, by State all of them.
+    ''' </summary>
+    Public Function LoadInfantFormulaIssuedByAge(ByVal AgencyId As String, ByVal ClinicID As String, ByVal participationDate As Integer, ByVal rby As StateOfficeReportEnum) As dsInfantFormulaIssuedByAge2
+        Dim byAgency As Boolean = (rby = StateOfficeReportEnum.Agency OrElse rby = StateOfficeReportEnum.Clinic)
+        Dim byClinic As Boolean = (rby = StateOfficeReportEnum.Clinic)
+        Dim agencyFilter As String = If(byAgency, If(AgencyId, ""), "")
+        Dim clinicFilter As String = If(byClinic, If(ClinicID, ""), "")
+        Try
+            Dim issued As DataTable = FormulaQuery( _
+                "SELECT DISTINCT FIS.STATEWICID, M.DATEOFBIRTH, FF.FORMULATYPE " & _
+                "FROM FOODINSTRUMENTSET FIS " & _
+                "JOIN MEMBER M ON M.STATEWICID = FIS.STATEWICID " & _
+                "JOIN FOODINSTRUMENT FI ON FI.FOODINSTRUMENTSETID = FIS.FOODINSTRUMENTSETID " & _
+                "JOIN FOODINSTRUMENTITEM FII ON FII.FOODINSTRUMENTID = FI.FOODINSTRUMENTID " & _
+                "JOIN FOODITEMFORMULA FF ON FF.FOODITEMID = FII.FOODITEMID " & _
+                "WHERE FIS.WICSTATUS = 'I' AND FIS.PARTICIPATIONDATE = @ParticipationDate AND FI.VOIDEDDATE IS NULL " & _
+                "AND M.DATEOFBIRTH IS NOT NULL AND (@AgencyId = '' OR FIS.AGENCYID = @AgencyId) " & _
+                "AND (@ClinicId = '' OR FIS.SERVICESITEID = @ClinicId)", _
+                participationDate, agencyFilter, clinicFilter)
+
+            Dim monthStart As New Date(participationDate \ 100, participationDate Mod 100, 1)
+            Dim infants As New Dictionary(Of String, List(Of String))
+            For Each dr As DataRow In issued.Rows
+                Dim prefix As String
+                Select Case CStr(dr("FORMULATYPE")).Trim
+                    Case WIC.Common.Enums.FormulaTypeEnum.ContactFlag : prefix = "Contact"
+                    Case WIC.Common.Enums.FormulaTypeEnum.NonContactFlag : prefix = "NonContact"
+                    Case WIC.Common.Enums.FormulaTypeEnum.SpecialFlag : prefix = "Medical"
+                    Case Else : Continue For
+                End Select
+                Dim dob As Date = CDate(dr("DATEOFBIRTH"))
+                Dim months As Integer = (monthStart.Year - dob.Year) * 12 + monthStart.Month - dob.Month
+                If dob.Day > 1 Then months -= 1
+                Dim band As String = If(months < 1, "01", If(months >= 12, "1212", months.ToString & (months + 1).ToString))
+                If Not infants.ContainsKey(prefix & band) Then infants(prefix & band) = New List(Of String)
+                If Not infants(prefix & band).Contains(CStr(dr("STATEWICID"))) Then infants(prefix & band).Add(CStr(dr("STATEWICID")))
+            Next
+
+            Dim row As DataRow = mDS.InfantFormulaIssuedByAge.NewRow()
+            For Each prefix As String In New String() {"Contact", "NonContact", "Medical"}
+                For Each band As String In New String() {"01", "12", "23", "34", "45", "56", "67", "78", "89", "910", "1011", "1112", "1212"}
+                    row(prefix & band) = If(infants.ContainsKey(prefix & band), infants(prefix & band).Count, 0).ToString
+                Next
+            Next
+            If byAgency Then
+                row("AGENCYID") = agencyFilter
+                row("AGENCYNAME") = FormulaName("SELECT NAME FROM AGENCY WHERE AGENCYID = @AgencyId", agencyFilter, clinicFilter)
+            End If
+            If byClinic Then
+                row("ClinicID") = clinicFilter
+                row("ClinicName") = FormulaName("SELECT SERVICESITENAME FROM SERVICESITE WHERE AGENCYID = @AgencyId AND SERVICESITEID = @ClinicId", agencyFilter, clinicFilter)
+            End If
+            mDS.InfantFormulaIssuedByAge.Rows.Add(row)
+            mDS.AcceptChanges()
+            Return mDS
+        Catch ex As Exception
+            Throw ex
+        Finally
+            If Not DBHelper.DatabaseConnection Is Nothing AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Function
+
+    Private Function FormulaQuery(ByVal sql As String, ByVal participationDate As Integer, ByVal agencyId As String, ByVal clinicId As String) As DataTable
+        Dim command As New SqlCommand(sql)
+        command.Parameters.Add("@ParticipationDate", SqlDbType.VarChar, 6).Value = participationDate.ToString
+        command.Parameters.Add("@AgencyId", SqlDbType.VarChar, 3).Value = agencyId
+        command.Parameters.Add("@ClinicId", SqlDbType.VarChar, 3).Value = clinicId
+        Return DBUtil.ExecuteDataTable(command, DBHelper.DatabaseConnection)
+    End Function
+
+    Private Function FormulaName(ByVal sql As String, ByVal agencyId As String, ByVal clinicId As String) As String
+        Dim dt As DataTable = FormulaQuery(sql, 0, agencyId, clinicId)
+        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return ""
+        Return CStr(dt.Rows(0)(0)).Trim
+    End Function
+
     Public Function InfantFormulaIssuedByAgeReportHeader() As ArrayList
         Dim ayHeader As New ArrayList
         Try

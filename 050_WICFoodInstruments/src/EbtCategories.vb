@@ -113,6 +113,73 @@ Public Class EbtCategories
     End Function
 
     ''' <summary>
+    ''' Fills the dataset's EbtCatSubcats table with one row per category/subcategory pair of
+    ''' EBTFOODCATSUBCATEGORY, ordered by category and subcategory: CatDisplay is "Cat CatDescription",
+    ''' SubcatDisplay "Subcat SubcatDescription", Display "Cat Subcat SubcatDescription", Active "Y"
+    ''' when not set, Mapped "Y" when a UPC or a food distribution item uses the pair, IssuedTo "Y"
+    ''' when benefits were issued to it (an item detail of transaction type 1), Flag " " (unchanged).
+    ''' With LoadOnlyUnused only the pairs no food distribution item uses are listed, and the
+    ''' AssignedCatSubcats (the item each used pair belongs to) and IssuedCatSubcats (the item, category
+    ''' and subcategory of each issued detail) tables are filled as well.
+    ''' </summary>
+    Public Sub LoadCatSubcats(ByVal LoadOnlyUnused As Boolean)
+        Const UsedByItem As String = "EXISTS (SELECT 1 FROM FOODDISTRIBUTIONITEM D WHERE D.FOODCATEGORYCD = CS.FOODCATEGORYCD AND D.FOODSUBCATEGORYCD = CS.FOODSUBCATEGORYCD)"
+        Try
+            Dim sql As String = _
+                "SELECT CS.FOODCATEGORYCD, CS.FOODSUBCATEGORYCD, CS.FOODCATDESCRIPTION, CS.FOODSUBCATDESCRIPTION, CS.UNITOFMEASURECD, CS.ACTIVE, CS.SUBCATSHORTDESCRIPTION, " & _
+                "CASE WHEN " & UsedByItem & " OR EXISTS (SELECT 1 FROM EBTAUTHORIZEDUPC U WHERE U.FOODCATEGORYCD = CS.FOODCATEGORYCD AND U.FOODSUBCATEGORYCD = CS.FOODSUBCATEGORYCD) THEN 'Y' ELSE 'N' END AS MAPPED, " & _
+                "CASE WHEN EXISTS (SELECT 1 FROM FOODINSTRUMENTITEMDETAIL F WHERE F.TRANSACTIONTYPEID = @IssuedType AND F.FOODCATEGORYCD = CS.FOODCATEGORYCD AND F.FOODSUBCATEGORYCD = CS.FOODSUBCATEGORYCD) THEN 'Y' ELSE 'N' END AS ISSUEDTO " & _
+                "FROM EBTFOODCATSUBCATEGORY CS " & _
+                If(LoadOnlyUnused, "WHERE NOT " & UsedByItem & " ", "") & _
+                "ORDER BY CS.FOODCATEGORYCD, CS.FOODSUBCATEGORYCD"
+            For Each dr As DataRow In CatSubcatQuery(sql).Rows
+                Dim cat As String = CatSubcatText(dr("FOODCATEGORYCD"))
+                Dim subcat As String = CatSubcatText(dr("FOODSUBCATEGORYCD"))
+                Dim catDesc As String = CatSubcatText(dr("FOODCATDESCRIPTION"))
+                Dim subcatDesc As String = CatSubcatText(dr("FOODSUBCATDESCRIPTION"))
+                Dim active As String = CatSubcatText(dr("ACTIVE"))
+                ds.EbtCatSubcats.AddEbtCatSubcatsRow(cat, catDesc, cat & " " & catDesc, subcat, subcatDesc, subcat & " " & subcatDesc, _
+                    cat & " " & subcat & " " & subcatDesc, CatSubcatText(dr("UNITOFMEASURECD")), If(active = "", "Y", active), _
+                    CStr(dr("MAPPED")), " ", CatSubcatText(dr("SUBCATSHORTDESCRIPTION")), CStr(dr("ISSUEDTO")))
+            Next
+
+            If LoadOnlyUnused Then
+                For Each dr As DataRow In CatSubcatQuery( _
+                        "SELECT MIN(DISTRIBUTIONITEMID), FOODCATEGORYCD, FOODSUBCATEGORYCD FROM FOODDISTRIBUTIONITEM " & _
+                        "WHERE FOODCATEGORYCD IS NOT NULL AND FOODSUBCATEGORYCD IS NOT NULL GROUP BY FOODCATEGORYCD, FOODSUBCATEGORYCD").Rows
+                    ds.AssignedCatSubcats.AddAssignedCatSubcatsRow(CDbl(dr(0)), CStr(dr(1)), CStr(dr(2)))
+                Next
+                For Each dr As DataRow In CatSubcatQuery( _
+                        "SELECT DISTINCT DISTRIBUTIONITEMID, FOODCATEGORYCD, FOODSUBCATEGORYCD FROM FOODINSTRUMENTITEMDETAIL " & _
+                        "WHERE TRANSACTIONTYPEID = @IssuedType AND FOODCATEGORYCD IS NOT NULL AND FOODSUBCATEGORYCD IS NOT NULL").Rows
+                    ds.IssuedCatSubcats.AddIssuedCatSubcatsRow(CDbl(dr(0)), CStr(dr(1)), CStr(dr(2)))
+                Next
+            End If
+            ds.AcceptChanges()
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs one query of LoadCatSubcats; @IssuedType is the transaction type of an issued item
+    ''' detail ("1").
+    ''' </summary>
+    Private Function CatSubcatQuery(ByVal sql As String) As DataTable
+        Dim command As New System.Data.SqlClient.SqlCommand(sql)
+        command.Parameters.Add("@IssuedType", SqlDbType.VarChar, 10).Value = "1"
+        If DBHelper.inTransaction Then command.Transaction = DBHelper.Transaction
+        Return DBUtil.ExecuteDataTable(command, DBHelper.DatabaseConnection)
+    End Function
+
+    Private Function CatSubcatText(ByVal value As Object) As String
+        If IsDBNull(value) Then Return ""
+        Return CStr(value).Trim
+    End Function
+
+    ''' <summary>
     ''' Acts on each row's Flag. "I" inserts, "U" updates and "D" deletes, keyed on category and
     ''' subcategory; any other flag is skipped. Nothing here undoes earlier statements. An exception
     ''' leaves the rows already written in the database, with their flags cleared.
