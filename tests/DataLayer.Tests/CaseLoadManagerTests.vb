@@ -1,0 +1,40 @@
+Imports WIC.CaseloadMgmt
+
+Public Class CaseLoadManagerTests
+    Implements IClassFixture(Of StandInServer)
+
+    Private ReadOnly mServer As StandInServer
+
+    Public Sub New(server As StandInServer)
+        mServer = server
+        mServer.UseAsLocalDatabase()
+    End Sub
+
+    <Fact>
+    Public Sub TheMonthlyTerminationSummaryCountsEachClinicsTerminationsByReasonAndCategory()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO AGENCY (AGENCYID, NAME) VALUES ('001', 'North County')")
+        helper.ExecuteNonQuery("INSERT INTO SERVICESITE (AGENCYID, SERVICESITEID, SERVICESITENAME) VALUES ('001', '1', 'Main Clinic')")
+        helper.ExecuteNonQuery("INSERT INTO SERVICESITE (AGENCYID, SERVICESITEID, SERVICESITENAME) VALUES ('001', '12', 'Annex')")
+        helper.ExecuteNonQuery("INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION) VALUES ('TERMREASON', '5', 'Moved away')")
+        Dim terminations = {New Object() {1, "1", "P", "5", "3/10/2024"}, New Object() {2, "1", "P", "5", "3/20/2024"},
+                            New Object() {3, "1", "I", "5", "3/21/2024"}, New Object() {4, "1", "B", "0", "3/22/2024"},
+                            New Object() {5, "12", "C", "7", "3/5/2024"}, New Object() {6, "1", "P", "5", "4/1/2024"}}
+        For Each row In terminations
+            helper.ExecuteNonQuery(String.Format("INSERT INTO MEMBER (STATEWICID) VALUES ('W{0}')", row(0)))
+            helper.ExecuteNonQuery(String.Format("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, AGENCYID, SERVICESITEID, CERTWICSTATUS, CERTTERMREASON, CERTTERMDATE) VALUES ({0}, 'W{0}', '001', '{1}', '{2}', '{3}', '{4}')", row))
+        Next
+
+        Dim items = New CaseLoadManager().GetMonthlyTerminationSummaryItems("001", "1,12", 3, 2024)
+
+        Assert.Equal(2, items.Count)
+        Dim moved = items.Cast(Of MonthlyTerminationSummaryListItem)().Single(Function(i) i.TermReasonCode = "5")
+        Assert.Equal("Main Clinic", moved.ClinicName)
+        Assert.Equal("Moved away", moved.TermReasonDesc)
+        Assert.Equal(2, moved.PregnantCnt)
+        Assert.Equal(1, moved.InfantCnt)
+        Dim other = items.Cast(Of MonthlyTerminationSummaryListItem)().Single(Function(i) i.TermReasonCode = "7")
+        Assert.Equal("Unknown", other.TermReasonDesc)
+    End Sub
+
+End Class
