@@ -10680,3 +10680,6 @@ CREATE TABLE WHOLESALER (
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (WHOLESALERID)
 );
+
+-- V_EOD_SYSTEMDATETIME: the database's clock, which end-of-day processing (041 BatchProcessManager) stamps its changes with.
+CREATE VIEW V_EOD_SYSTEMDATETIME AS SELECT GETDATE() AS SystemDTTM;

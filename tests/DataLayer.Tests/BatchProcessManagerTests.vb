@@ -1,0 +1,31 @@
+Imports WIC.BatchProcess
+
+Public Class BatchProcessManagerTests
+    Implements IClassFixture(Of StandInServer)
+
+    Private ReadOnly mServer As StandInServer
+
+    Public Sub New(server As StandInServer)
+        mServer = server
+        mServer.UseAsLocalDatabase()
+    End Sub
+
+    <Fact>
+    Public Sub EndOfDayTerminatesMembersWhoseCertificationLapsedOverThirtyDaysAgoWithoutAPendingOne()
+        Dim helper = mServer.NewHelper()
+        Dim members = {New Object() {1, 40, "NULL"}, New Object() {2, 20, "NULL"}, New Object() {3, 40, "9"}}
+        For Each row In members
+            helper.ExecuteNonQuery(String.Format("INSERT INTO MEMBER (STATEWICID, CERTIFICATIONID, TERMINATED, CERTIFICATIONDUEDATE, PENDINGCERTIFICATIONID) VALUES ('W{0}', {0}, 'N', '{1:MM/dd/yyyy}', {2})", row(0), Today.AddDays(-CInt(row(1))), row(2)))
+            helper.ExecuteNonQuery(String.Format("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID) VALUES ({0}, 'W{0}')", row(0)))
+        Next
+
+        ' The recertification check is one step of DoAdjustments, the end-of-day run.
+        GetType(BatchProcessManager).GetMethod("CheckRecertifyFailure", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(New BatchProcessManager(), Nothing)
+
+        Assert.Equal("Y", helper.ExecuteScalar("SELECT TERMINATED FROM MEMBER WHERE STATEWICID = 'W1'"))
+        Assert.Equal("C", helper.ExecuteScalar("SELECT CERTTERMREASON FROM CERTCONTACT WHERE CERTIFICATIONID = 1"))
+        Assert.Equal("N", helper.ExecuteScalar("SELECT TERMINATED FROM MEMBER WHERE STATEWICID = 'W2'"))
+        Assert.Equal("N", helper.ExecuteScalar("SELECT TERMINATED FROM MEMBER WHERE STATEWICID = 'W3'"))
+    End Sub
+
+End Class
