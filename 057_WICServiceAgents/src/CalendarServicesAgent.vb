@@ -1684,7 +1684,7 @@ Public Class CalendarServicesAgent : Inherits ServiceAgentBase
             If Not classEnrollemntData Is Nothing AndAlso classEnrollemntData.Tables.Count > 0 Then
                 ' ToLocalTime runs on the DataSet before the rows are converted, so the
                 ' conversion sees its changes.
-                ToLocalTime(classEnrollemntData)
+                modDataSet.ToLocalTime(classEnrollemntData)
                 Return DirectCast(ObjectTranslator.toBusinessObjectCollection(classEnrollemntData.Tables(0), GetType(WIC.Calendar.ClassEnrollmentReportListItems), GetType(WIC.Calendar.ClassEnrollmentReportListItem), Nothing), WIC.Calendar.ClassEnrollmentReportListItems)
             Else
                 Return New WIC.Calendar.ClassEnrollmentReportListItems

@@ -497,9 +497,9 @@ Public Class FoodInstrumentServiceAgent
                 Dim trans As New Translator
                 Dim strItems As String
                 ' Uses the same linked-items service call as
-                ' GetFoodInstrumentItemsWithLinkedItems, without the isEbt flag, and the same
+                ' GetFoodInstrumentItemsWithLinkedItems, with the isEbt flag False, and the same
                 ' manager call offline.
-                strItems = ServiceInstance.FoodInstrumentServices().GetFoodInstrumentItemsWithLinkedItems(foodInstrumentId)
+                strItems = ServiceInstance.FoodInstrumentServices().GetFoodInstrumentItemsWithLinkedItems(foodInstrumentId, False)
                 trans.fromXML(strItems, fiis)
                 trans = Nothing
 

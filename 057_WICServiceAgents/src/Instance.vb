@@ -29,7 +29,7 @@ Public Class Instance
     Private Shared mBatchProcessServicesAgent As BatchProcessServicesAgent
 
     ' add support for DataSynchronizationAgent
-    Private Shared mDataSyncServicesMIMETOAgent As DataSynchronizationMIMETO.DataSyncServicesMIMETOAgent
+    Private Shared mDataSyncServicesMIMETOAgent As DataSyncServicesMIMETOAgent
 
     'Allows the application to set the Online property of all services
     'instantiated by this singleton 'instance' to the passed value.
@@ -189,10 +189,10 @@ Public Class Instance
     ''' Retrieves an DataSyncServicesMIMETOAgent.
     ''' </summary>
     ''' <returns></returns>
-    Public Shared Function DataSyncServicesMIMETOAgent() As DataSynchronizationMIMETO.DataSyncServicesMIMETOAgent
+    Public Shared Function DataSyncServicesMIMETOAgent() As DataSyncServicesMIMETOAgent
 
         If mDataSyncServicesMIMETOAgent Is Nothing Then
-            mDataSyncServicesMIMETOAgent = New DataSynchronizationMIMETO.DataSyncServicesMIMETOAgent()
+            mDataSyncServicesMIMETOAgent = New DataSyncServicesMIMETOAgent()
         End If
 
         Return mDataSyncServicesMIMETOAgent

@@ -124,7 +124,7 @@ Public Class NonWicServicesAgent
             ' A reply that is empty or only whitespace is not read. Any other reply is parsed into
             ' a BusinessObject that is then dropped, so only the effects of parsing it matter.
             If strResponse.Trim.Length <> 0 Then
-                translator.fromXML(strResponse, New BusinessObject)
+                translator.fromXML(strResponse, New NonWicWoman)
             End If
         Else
             Dim checkManger As New NonWicMananger

@@ -15,7 +15,7 @@ Partial Public Class ParticipantServicesAgent
             Dim strXML As String
             Dim strResponse As String
             strXML = ""
-            strXML = Utilities.FromObjectToXML(DPs)
+            strXML = Common.Utilities.FromObjectToXML(DPs)
             ' Online, a save reports failure only through the response string checked on the
             ' next line.
             strResponse = Me.ServiceInstance.ParticipantServices.SaveDuplicateParticipants(strXML)
@@ -73,7 +73,7 @@ Partial Public Class ParticipantServicesAgent
             Dim strXML As String
             Dim strResponse As String
             strXML = ""
-            strXML = Utilities.FromObjectToXML(DP)
+            strXML = Common.Utilities.FromObjectToXML(DP)
             ' Online, a save reports failure only through the response string checked on the
             ' next line.
             strResponse = Me.ServiceInstance.ParticipantServices.SaveDuplicateParticipant(strXML)
@@ -619,8 +619,8 @@ Partial Public Class ParticipantServicesAgent
 
         ' Dates are normalized before both the online and the offline call. Omitted dates
         ' arrive as Date's default value and are normalized the same way.
-        pStartDate = Utilities.GetTimeZoneSafeDate(pStartDate)
-        pEndDate = Utilities.GetTimeZoneSafeDate(pEndDate)
+        pStartDate = Common.Utilities.GetTimeZoneSafeDate(pStartDate)
+        pEndDate = Common.Utilities.GetTimeZoneSafeDate(pEndDate)
 
         ds = Nothing
         If Me.IsOnLine Then
@@ -672,7 +672,7 @@ Partial Public Class ParticipantServicesAgent
                                                     , ByVal pAmountBreastfeeding As String, ByVal pAmountBreastfeeding2 As String) As Boolean
 
         ' The date is normalized before either path uses it.
-        pCertStartDate = Utilities.GetTimeZoneSafeDate(pCertStartDate)
+        pCertStartDate = Common.Utilities.GetTimeZoneSafeDate(pCertStartDate)
         If Me.IsOnLine Then
             Dim strXML As String = ServiceInstance.ParticipantServices.GetNutritionAssessmentMismatchesCertification(pStateWicID, pCertStartDate, pWicStatus, pAgeCategoryID, pAmountBreastfeeding, pAmountBreastfeeding2)
             ' The service returns an enveloped scalar, which is unwrapped and converted to

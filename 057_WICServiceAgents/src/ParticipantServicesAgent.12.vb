@@ -329,10 +329,15 @@ Partial Public Class ParticipantServicesAgent
     End Sub
 #End Region
 
-    Private Enum ParticipantSearchTypeEnum
+    Private Enum SearchConstants
         pstClinic = 0
         pstOnSite = 1
         pstStatewide = 2
         pstDailyAppointments = 3
+        SearchInClinic = pstClinic
+        SearchAgency = pstOnSite
+        SearchInStatewide = pstStatewide
+        SearchInDailyAppointments = pstDailyAppointments
+        SearchForDulicates = pstStatewide
     End Enum
 End Class

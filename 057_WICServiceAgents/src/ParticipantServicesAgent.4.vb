@@ -60,7 +60,7 @@ Partial Public Class ParticipantServicesAgent
         ' Search takes its criteria by position. Only lastName, firstName and dateOfBirth are
         ' filled, and every other criterion is passed as "". Keep the argument order aligned with
         ' Search's signature.
-        Return Search(ParticipantSortOptions.SearchForDulicates, "", "", "", "", lastName, firstName, "", dateOfBirth, "", "", "", "", "", "")
+        Return Search(SearchConstants.SearchForDulicates, "", "", "", "", lastName, firstName, "", dateOfBirth, "", "", "", "", "", "")
     End Function
 
     Public Function SearchForDuplicatesInExternalSystem(ByVal lastName As String, ByVal firstName As String, ByVal dateOfBirth As String) As ParticipantListItems

@@ -169,7 +169,7 @@ End Sub
         Catch ex As Exception
             ' This catch is reached before the empty-list step. If HandleSearchException
             ' returns normally, the method returns Nothing.
-            Utilities.HandleSearchException(ex)
+            Common.Utilities.HandleSearchException(ex)
         End Try
 
         Return result
@@ -223,7 +223,7 @@ End Sub
                 row.SuppFeedBeganDate = newChild.SupplementalFeedingBeganDate
             End If
             row.CurrentlyBreastfedBeyondOneYear = If(newChild.CurrentlyBreastfedBeyondOneYear, "Y", "N")
-            row.CreateUserID = Utilities.GetModifyUserID
+            row.CreateUserID = Common.Utilities.GetModifyUserID
             row.CreateDTTM = changedDate
             bfHistory.BFHistory.Rows.Add(row)
 
@@ -380,7 +380,7 @@ End Sub
                 row.StateWICID = stateWicId
                 row.ChangedDTTM = changedDate
                 row.StoppedBFReason = reason
-                row.CreateUserID = Utilities.GetModifyUserID
+                row.CreateUserID = Common.Utilities.GetModifyUserID
                 row.CreateDTTM = changedDate
                 bfHistory.BFReasonsStoppedHistory.Rows.Add(row)
 

@@ -22,6 +22,15 @@ Public MustInherit Class ServiceAgentBase
             mSettings.IsOnLine = Value
         End Set
     End Property
+
+    ''' <summary>
+    ''' The shared web service clients, as the agents reach them through Me.ServiceInstance.
+    ''' </summary>
+    Protected ReadOnly Property ServiceInstance() As ServiceInstance
+        Get
+            Return New ServiceInstance
+        End Get
+    End Property
 #End Region
 
 

@@ -49,7 +49,7 @@ Public Class ServiceInstance
             ' The credentials come from the identity on the calling thread at this moment.
             ' Building the first client on a thread with another principal fixes that principal's
             ' credentials into the shared instance until the next reset.
-            mBreastfeedingServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mBreastfeedingServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
         Return mBreastfeedingServices
     End Function
@@ -64,7 +64,7 @@ Public Class ServiceInstance
         mNonWicServices.PreAuthenticate = True
         mNonWicServices.Timeout = Timeout()
         mNonWicServices.Proxy = Proxy()
-        mNonWicServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+        mNonWicServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
 
         Return mNonWicServices
     End Function
@@ -77,7 +77,7 @@ Public Class ServiceInstance
             mBatchProcessService.PreAuthenticate = True
             mBatchProcessService.Timeout = Timeout()
             mBatchProcessService.Proxy = Proxy()
-            mBatchProcessService.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mBatchProcessService.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
         Return mBatchProcessService
     End Function
@@ -91,7 +91,7 @@ Public Class ServiceInstance
             mCalendarServices.PreAuthenticate = True
             mCalendarServices.Timeout = Timeout()
             mCalendarServices.Proxy = Proxy()
-            mCalendarServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mCalendarServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
         Return mCalendarServices
     End Function
@@ -109,7 +109,7 @@ Public Class ServiceInstance
             mCaseLoadServices.PreAuthenticate = True
             mCaseLoadServices.Timeout = Timeout()
             mCaseLoadServices.Proxy = Proxy()
-            mCaseLoadServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mCaseLoadServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
 
         Return mCaseLoadServices
@@ -127,7 +127,7 @@ Public Class ServiceInstance
             mFinancialServices.PreAuthenticate = True
             mFinancialServices.Timeout = Timeout()
             mFinancialServices.Proxy = Proxy()
-            mFinancialServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mFinancialServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
 
         End If
 
@@ -145,7 +145,7 @@ Public Class ServiceInstance
             mInventoryServices.PreAuthenticate = True
             mInventoryServices.Timeout = Timeout()
             mInventoryServices.Proxy = Proxy()
-            mInventoryServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mInventoryServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
 
         Return mInventoryServices
@@ -161,7 +161,7 @@ Public Class ServiceInstance
             mDirectDistributionServices.PreAuthenticate = True
             mDirectDistributionServices.Timeout = Timeout()
             mDirectDistributionServices.Proxy = Proxy()
-            mDirectDistributionServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mDirectDistributionServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
 
         Return mDirectDistributionServices
@@ -177,7 +177,7 @@ Public Class ServiceInstance
             mDataSyncServices.PreAuthenticate = True
             mDataSyncServices.Timeout = Timeout()
             mDataSyncServices.Proxy = Proxy()
-            mDataSyncServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mDataSyncServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
             ' This overrides the value from Timeout() and always leaves sync calls without a time
             ' limit. A later change to Timeout() will not reach this client.
             mDataSyncServices.Timeout = -1
@@ -199,7 +199,7 @@ Public Class ServiceInstance
             mDataSyncServicesMIMETO.PreAuthenticate = True
             mDataSyncServicesMIMETO.Timeout = Timeout()
             mDataSyncServicesMIMETO.Proxy = Proxy()
-            mDataSyncServicesMIMETO.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mDataSyncServicesMIMETO.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
             ' As with DataSyncServices, this fixes the client at no time limit whatever Timeout()
             ' returns.
             mDataSyncServicesMIMETO.Timeout = -1
@@ -218,7 +218,7 @@ Public Class ServiceInstance
             mVendorServices.PreAuthenticate = True
             mVendorServices.Timeout = Timeout()
             mVendorServices.Proxy = Proxy()
-            mVendorServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mVendorServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
 
         Return mVendorServices
@@ -234,7 +234,7 @@ Public Class ServiceInstance
             mSystemServices.PreAuthenticate = True
             mSystemServices.Timeout = Timeout()
             mSystemServices.Proxy = Proxy()
-            mSystemServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mSystemServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
 
         Return mSystemServices
@@ -250,7 +250,7 @@ Public Class ServiceInstance
             mParticipantServices.PreAuthenticate = True
             mParticipantServices.Timeout = Timeout()
             mParticipantServices.Proxy = Proxy()
-            mParticipantServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mParticipantServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
 
         Return mParticipantServices
@@ -266,7 +266,7 @@ Public Class ServiceInstance
             mSecurityServices.PreAuthenticate = True
             mSecurityServices.Timeout = Timeout()
             mSecurityServices.Proxy = Proxy()
-            mSecurityServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mSecurityServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
 
         Return mSecurityServices
@@ -282,7 +282,7 @@ Public Class ServiceInstance
             mFoodInstrumentServices.PreAuthenticate = True
             mFoodInstrumentServices.Timeout = Timeout()
             mFoodInstrumentServices.Proxy = Proxy()
-            mFoodInstrumentServices.Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            mFoodInstrumentServices.Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
         End If
 
         Return mFoodInstrumentServices
@@ -301,7 +301,7 @@ Public Class ServiceInstance
                 .PreAuthenticate = True
                 .Timeout = Timeout()
                 .Proxy = Proxy()
-                .Credentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+                .Credentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
             End With
         End If
 
@@ -354,7 +354,7 @@ Public Class ServiceInstance
         Try
             ' Credentials are fetched once and the same object goes to every client below. If
             ' GetCredentials throws, no client is changed.
-            Dim credentials As System.Net.ICredentials = CredentialProvider.GetCredentials(System.Threading.Thread.CurrentPrincipal.Identity)
+            Dim credentials As System.Net.ICredentials = CredentialProvider.GetCredentials(CType(System.Threading.Thread.CurrentPrincipal.Identity, IUser))
             ' A client that has not been built yet is skipped. It gets the then-current
             ' credentials when its accessor first builds it.
             If Not mVendorServices Is Nothing Then

@@ -2800,7 +2800,7 @@ Public Class VendorServicesAgent
 				' before any XML is read.
 				If WIC.Common.ExceptionTranslator.ObjectContainsException(oResult) Then
 					oErrorObject = New ExceptionTranslator(oResult)
-					Throw oErrorObject
+					Throw CType(oErrorObject, Exception)
 				End If
 
 				Using oStringReader As New IO.StringReader(oResult)
@@ -2840,7 +2840,7 @@ Public Class VendorServicesAgent
 				oResult = ServiceInstance.VendorServices.VendorEventReassign(pOldEventID, pOldFollowupID, pNewVendorID, pNewParentID, pNewParentIsEvent, pNewParentIsFollowup, pModifyUserId)
 				If WIC.Common.ExceptionTranslator.ObjectContainsException(oResult) Then
 					oErrorObject = New ExceptionTranslator(oResult)
-					Throw oErrorObject
+					Throw CType(oErrorObject, Exception)
 				End If
 			Else
 				oManager = New VendorManager
@@ -3519,7 +3519,7 @@ Public Class VendorServicesAgent
 
 				If ExceptionTranslator.ObjectContainsException(sResult) Then
 					Using oErrorObject As New ExceptionTranslator(sResult)
-						Throw oErrorObject
+						Throw CType(oErrorObject, Exception)
 					End Using
 				End If
 
@@ -3593,7 +3593,7 @@ Public Class VendorServicesAgent
 
 				If ExceptionTranslator.ObjectContainsException(sResult) Then
 					Using oErrorObject As New ExceptionTranslator(sResult)
-						Throw oErrorObject
+						Throw CType(oErrorObject, Exception)
 					End Using
 				End If
 

@@ -164,7 +164,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/GetPeerCounselorReferralData", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetPeerCounselorReferralData(ByVal AgencyID As String, ByVal ClinicIDs As String, ByVal FromDate As Date, ByVal ToDate As Date, ByVal ReportBy As StateOfficeReportEnum, ByVal ContactReportType As PeerCounselorContactReportTypeEnum) As String
             ' Arguments are matched to the service's parameters by position, not by name, so this
             ' array must follow the signature order.
@@ -224,7 +224,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/GetBFCounselors", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetBFCounselors() As String
             ' New Object(-1) {} is an empty array: an upper bound of -1 gives length 0, which
             ' matches an operation with no parameters.
@@ -269,7 +269,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/SaveBFCounselor", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveBFCounselor(ByVal bfCounselor As String) As String
             ' The counselor travels as one string. This class neither builds nor checks its
             ' format, so the caller and the service must agree on it.
@@ -313,7 +313,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/GetBFCounselorContactHistory", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetBFCounselorContactHistory(ByVal stateWicId As String) As String
             ' The history comes back as a single string for the given stateWicId. The id is sent
             ' unchanged.
@@ -354,7 +354,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/SaveBFCounselorContact", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveBFCounselorContact(ByVal bfCounselorContactListItem As String) As String
             ' Follows the same one-string rule as SaveBFCounselor: the contact's format is agreed
             ' between the caller and the service, not checked here.
@@ -397,7 +397,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/GetBFSummaryReportItems", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetBFSummaryReportItems(ByVal agencyid As String, ByVal clinicIds As String, ByVal SelectedMonth As Integer, ByVal SelectedYear As Integer, ByVal rBy As StateOfficeReportEnum) As String
             ' SelectedMonth and SelectedYear are plain integers and are not range-checked here, so
             ' a month of 0 or 13 reaches the service unchanged. clinicIds is a single string here,
@@ -441,7 +441,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/GetBFCounselorReferrals", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetBFCounselorReferrals(ByVal fromDate As Date, ByVal toDate As Date) As String
             ' Both dates are sent as given; nothing here checks that fromDate is not after toDate.
             Dim results() As Object = Me.Invoke("GetBFCounselorReferrals", New Object() {fromDate, toDate})
@@ -481,7 +481,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/LoadBreastPumpIssuance", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function LoadBreastPumpIssuance(ByVal agencyId As String, ByVal clinicId As String, ByVal subClassType As String, ByVal subClassUse As String, ByVal fromDate As Date, ByVal toDate As Date) As String
             ' Takes a single clinicId rather than an array. subClassType comes before subClassUse,
             ' and both are free strings passed unchanged.
@@ -523,7 +523,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/GetBFSupplyIssueListItems", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetBFSupplyIssueListItems(ByVal clinicIds() As String, ByVal fromDate As Date, ByVal toDate As Date) As String
             ' clinicIds is a String array serialized as repeated elements. An empty array or
             ' Nothing is passed through without a check.
@@ -564,7 +564,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/GetBreastpumpIssueListItems", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetBreastpumpIssueListItems(ByVal clinicIds() As String, ByVal subClassType As String, ByVal subClassUse As String, ByVal fromDate As Date, ByVal toDate As Date, ByVal includeNonWic As Boolean) As String
             ' The order here is subClassType, then subClassUse, then the two dates and
             ' includeNonWic.
@@ -606,7 +606,7 @@ Namespace BreastfeedingServices
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/GetBreastpumpIssueToBFCounselorsL"& _ 
             "istItems", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetBreastpumpIssueToBFCounselorsListItems(ByVal clinicIds() As String, ByVal subClassUse As String, ByVal subClassType As String, ByVal fromDate As Date, ByVal ToDate As Date) As String
             ' Here subClassUse comes before subClassType, the reverse of
             ' GetBreastpumpIssueListItems. Both are Strings, so swapped arguments still compile
@@ -650,7 +650,7 @@ Namespace BreastfeedingServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/GetBreastpumpLoanedLocations", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetBreastpumpLoanedLocations(ByVal selectedClinicIds() As String) As String
             ' The only argument is the array of selected clinic ids, sent unchanged.
             Dim results() As Object = Me.Invoke("GetBreastpumpLoanedLocations", New Object() {selectedClinicIds})
@@ -691,7 +691,7 @@ Namespace BreastfeedingServices
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/BreastfeedingServices/GetBreastpumpReturnedToManufactur"& _ 
             "erListItems", RequestNamespace:="http://localhost/Wic.Services/BreastfeedingServices", ResponseNamespace:="http://localhost/Wic.Services/BreastfeedingServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.ServiceAgents.BreastfeedingServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetBreastpumpReturnedToManufacturerListItems(ByVal clinicIds() As String, ByVal fromDate As Date, ByVal toDate As Date) As String
             ' Takes a clinic id array and a date range, in the same shape as
             ' GetBFSupplyIssueListItems.

@@ -199,7 +199,7 @@ Namespace DirectDistributionServices
         ''' only that operation.
         ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/Search", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function Search(ByVal HouseHoldID As String, ByVal GroceryListID As String, ByVal StateWicID As String, ByVal ParticipantLastName As String, ByVal ParticipantFirstName As String, ByVal ParticipantMI As String) As String
             ' The first argument must equal the name of this method, because the base class finds
             ' the attribute metadata by that name. The array must list the arguments in the same
@@ -262,7 +262,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/GetGroceryItems", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetGroceryItems(ByVal SerialNo As String, ByVal InventoryLocation As Integer) As String
             ' InventoryLocation is boxed as an Integer and always sent, including 0. An Integer
             ' value has no way to be omitted from the request.
@@ -298,7 +298,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/GetDIRFoodDistributed", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetDIRFoodDistributed(ByVal fromDate As String, ByVal toDate As String, ByVal agencyId As String, ByVal serviceSiteId As String, ByVal IncludeDetail As Boolean, ByVal IncludeSummary As Boolean) As String
             ' The two Boolean flags are always sent, including False; they are never omitted from
             ' the request.
@@ -334,7 +334,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/GetHeldReciepts", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetHeldReciepts() As String
             ' New Object(-1) {} is a zero-length array, because -1 is its upper bound. The
             ' operation takes no parameters, but Invoke still needs an array rather than Nothing.
@@ -370,7 +370,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/SaveHeldReciepts", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveHeldReciepts(ByVal HeldRecieptXml As String) As String
             ' Sends the XML text exactly as given. This client does not check that it is well
             ' formed, so a malformed document fails on the service side.
@@ -406,7 +406,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/DeleteHeldReciept", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function DeleteHeldReciept(ByVal HeldRecieptXml As String) As String
             ' Takes the same kind of XML string as SaveHeldReciepts, not a separate key, and
             ' returns the service's reply unchanged.
@@ -442,7 +442,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/SaveGroceryListTrans", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveGroceryListTrans(ByVal RedeemGroceryListXml As String) As String
             ' The redeemed grocery list travels as a single XML string parameter. The reply is
             ' returned as-is for the caller to interpret.
@@ -478,7 +478,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/GetDistributionHistory", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetDistributionHistory(ByVal SerialNo As String, ByVal DistributionItemID As Integer) As String
             ' Both arguments are always sent. A DistributionItemID of 0 is transmitted as 0, not
             ' left out.
@@ -514,7 +514,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/GetGroceryListDetail", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetGroceryListDetail(ByVal SerialNo As String) As String
             Dim results() As Object = Me.Invoke("GetGroceryListDetail", New Object() {SerialNo})
             Return CType(results(0),String)
@@ -548,7 +548,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/GetGroceryListReceipts", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetGroceryListReceipts(ByVal SerialNo As String) As String
             Dim results() As Object = Me.Invoke("GetGroceryListReceipts", New Object() {SerialNo})
             Return CType(results(0),String)
@@ -582,7 +582,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/LoadCVBActiveInventory", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function LoadCVBActiveInventory(ByVal LocactionId As Integer) As String
             ' LocactionId is the element name the service expects on the wire, so it must stay
             ' exactly as written.
@@ -618,7 +618,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/LoadCVBCompleteInventory", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function LoadCVBCompleteInventory(ByVal LocactionId As Integer) As String
             Dim results() As Object = Me.Invoke("LoadCVBCompleteInventory", New Object() {LocactionId})
             Return CType(results(0),String)
@@ -652,7 +652,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/SaveCVBInventory", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveCVBInventory(ByVal dsXml As String) As String
             ' dsXml is sent as one string element. Its size is limited only by the transport and
             ' the SOAP extension applied above.
@@ -694,7 +694,7 @@ Namespace DirectDistributionServices
         ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/LoadDirectDistributionFoodIns"& _ 
             "truments", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function LoadDirectDistributionFoodInstruments(ByVal householdID As String) As String
             Dim results() As Object = Me.Invoke("LoadDirectDistributionFoodInstruments", New Object() {householdID})
             Return CType(results(0),String)
@@ -729,7 +729,7 @@ Namespace DirectDistributionServices
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/LoadDirectDistributionFoodIns"& _ 
             "trumentItems", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function LoadDirectDistributionFoodInstrumentItems(ByVal foodInstrumentID As Integer) As String
             Dim results() As Object = Me.Invoke("LoadDirectDistributionFoodInstrumentItems", New Object() {foodInstrumentID})
             Return CType(results(0),String)
@@ -764,7 +764,7 @@ Namespace DirectDistributionServices
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/LoadFoodInstrumentItemsHist"& _ 
             "ory", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function LoadFoodInstrumentItemsHistory(ByVal stateWicID As String) As String
             Dim results() As Object = Me.Invoke("LoadFoodInstrumentItemsHistory", New Object() {stateWicID})
             Return CType(results(0),String)
@@ -799,7 +799,7 @@ Namespace DirectDistributionServices
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/LoadDirectDistributionActiveU"& _ 
             "pcs", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function LoadDirectDistributionActiveUpcs() As String
             ' Another operation with no parameters. The empty array is required here just as in
             ' GetHeldReciepts.
@@ -836,7 +836,7 @@ Namespace DirectDistributionServices
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/SaveDirectDistributionRedeem"& _ 
             "edFoodItems", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveDirectDistributionRedeemedFoodItems(ByVal dsXML As String) As String
             Dim results() As Object = Me.Invoke("SaveDirectDistributionRedeemedFoodItems", New Object() {dsXML})
             Return CType(results(0),String)
@@ -870,7 +870,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/GetSystemConfiguration", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetSystemConfiguration() As String
             ' The configuration reply arrives as one string and is not cached, so each call makes
             ' a new request to the service.
@@ -906,7 +906,7 @@ Namespace DirectDistributionServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Wic.Services/DirectDistributionServices/SaveSystemConfiguration", RequestNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", ResponseNamespace:="http://tempuri.org/Wic.Services/DirectDistributionServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         WIC.ServiceAgents.DirectDistributionServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveSystemConfiguration(ByVal dsXML As String) As String
             Dim results() As Object = Me.Invoke("SaveSystemConfiguration", New Object() {dsXML})
             Return CType(results(0),String)

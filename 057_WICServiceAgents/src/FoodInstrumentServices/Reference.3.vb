@@ -140,10 +140,6 @@ Namespace FoodInstrumentServices
     
     '''<remarks/>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _
-    Public Delegate Sub GetFoodInstrumentCompletedEventHandler(ByVal sender As Object, ByVal e As GetFoodInstrumentCompletedEventArgs)
-    
-    '''<remarks/>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _
     Public Delegate Sub GetBreastpumpCustodyChangesCompletedEventHandler(ByVal sender As Object, ByVal e As GetBreastpumpCustodyChangesCompletedEventArgs)
     
     '''<remarks/>
@@ -264,15 +260,7 @@ Namespace FoodInstrumentServices
     
     '''<remarks/>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _
-    Public Delegate Sub GetFoodPrescriptionCompletedEventHandler(ByVal sender As Object, ByVal e As GetFoodPrescriptionCompletedEventArgs)
-    
-    '''<remarks/>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _
     Public Delegate Sub SaveFoodPrescriptionCompletedEventHandler(ByVal sender As Object, ByVal e As SaveFoodPrescriptionCompletedEventArgs)
-    
-    '''<remarks/>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _
-    Public Delegate Sub GetFoodPrescriptionsCompletedEventHandler(ByVal sender As Object, ByVal e As GetFoodPrescriptionsCompletedEventArgs)
     
     '''<remarks/>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _
@@ -360,10 +348,6 @@ Namespace FoodInstrumentServices
     
     '''<remarks/>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _
-    Public Delegate Sub GetAllFoodItemsCompletedEventHandler(ByVal sender As Object, ByVal e As GetAllFoodItemsCompletedEventArgs)
-    
-    '''<remarks/>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _
     Public Delegate Sub SaveVendorFoodPriceMultiplierCompletedEventHandler(ByVal sender As Object, ByVal e As SaveVendorFoodPriceMultiplierCompletedEventArgs)
     
     '''<remarks/>
@@ -377,10 +361,6 @@ Namespace FoodInstrumentServices
     '''<remarks/>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _
     Public Delegate Sub GetFoodInstrumentSetForFiCompletedEventHandler(ByVal sender As Object, ByVal e As GetFoodInstrumentSetForFiCompletedEventArgs)
-    
-    '''<remarks/>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _
-    Public Delegate Sub GetFoodInstrumentSetCompletedEventHandler(ByVal sender As Object, ByVal e As GetFoodInstrumentSetCompletedEventArgs)
     
     '''<remarks/>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")> _

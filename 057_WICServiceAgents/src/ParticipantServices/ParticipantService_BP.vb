@@ -632,10 +632,10 @@ Partial Public Class Participant
                 ' "fault" or "FAULT" does not match. An empty Fault element is not translated
                 ' either.
                 If nod.LocalName.Equals("Fault") AndAlso nod.HasChildNodes Then
-                    ' A matching fault is converted by the factory and thrown as ProcessException.
+                    ' A matching fault is thrown as a ProcessException built from it.
                     ' Callers of this method can catch that type for structured faults. The new
                     ' exception's stack trace starts here, not inside Invoke.
-                    Throw New ProcessException(Wic.Common.SystemException.Factory.NewWebServicesExceptionFromSoapException(ex))
+                    Throw New ProcessException(ex)
                 End If
             End If
             ' Throw with no operand rethrows the same SoapException with its original stack trace.

@@ -51,7 +51,7 @@ Namespace ParticipantServices
         ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/IsGestationalDiabetesColumnSetFr" & _
             "omPreviousCert", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
-        <CompressionSoapExtensionAttributeAttribute()> _
+        <CompressionSoapExtensionAttribute()> _
         Public Function IsGestationalDiabetesColumnSetFromPreviousCert(ByVal stateWicId As String) As Boolean
             ' The operation name and the array order must match this method and its parameters. In
             ' Wrapped style the elements are written in array order. The metadata, including the
@@ -98,7 +98,7 @@ Namespace ParticipantServices
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/CheckForHouseholdLock", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
-        <CompressionSoapExtensionAttributeAttribute()> _
+        <CompressionSoapExtensionAttribute()> _
         Public Function CheckForHouseholdLock(ByVal householdId As String, ByVal stateWicId As String, ByVal userId As String, ByVal machineId As String) As System.Data.DataSet
             ' The four identifiers travel in this order. Swapping two of the String arguments
             ' still compiles but sends the wrong values.
@@ -139,7 +139,7 @@ Namespace ParticipantServices
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/UnlockHousehold", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
-        <CompressionSoapExtensionAttributeAttribute()> _
+        <CompressionSoapExtensionAttribute()> _
         Public Function UnlockHousehold(ByVal householdId As String, ByVal benefitsIssued As Boolean) As Boolean
             ' benefitsIssued is boxed into the array and sent as a boolean element after the
             ' household id.
@@ -180,7 +180,7 @@ Namespace ParticipantServices
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetLockedHouseholds", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
-        <CompressionSoapExtensionAttributeAttribute()> _
+        <CompressionSoapExtensionAttribute()> _
         Public Function GetLockedHouseholds(ByVal agencyId As Object) As System.Data.DataSet
             ' agencyId is typed Object, so the serializer writes it with a type taken from its
             ' run-time value. An Integer and a String holding the same digits go out as different
@@ -219,7 +219,7 @@ Namespace ParticipantServices
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetPrinterTrayHexValue", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
-        <CompressionSoapExtensionAttributeAttribute()> _
+        <CompressionSoapExtensionAttribute()> _
         Public Function GetPrinterTrayHexValue(ByVal printerName As String, ByVal stateUsed As String, ByVal trayCombo As Integer) As String
             ' trayCombo is sent as an Integer, unchanged. The answer comes back as a String and
             ' may be Nothing.
@@ -258,7 +258,7 @@ Namespace ParticipantServices
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetPrinterTrayRAWKIND", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
-        <CompressionSoapExtensionAttributeAttribute()> _
+        <CompressionSoapExtensionAttribute()> _
         Public Function GetPrinterTrayRAWKIND(ByVal printerName As String, ByVal stateUsed As String, ByVal trayCombo As Integer) As String
             ' This has the same shape as the hex lookup, and only the operation name differs. The
             ' name string must match this method's name exactly, or the lookup fails at run time.
@@ -296,7 +296,7 @@ Namespace ParticipantServices
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetPrintersForGivenState", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
-        <CompressionSoapExtensionAttributeAttribute()> _
+        <CompressionSoapExtensionAttribute()> _
         Public Function GetPrintersForGivenState(ByVal stateUsed As String) As System.Data.DataSet
             Dim results() As Object = Me.Invoke("GetPrintersForGivenState", New Object() {stateUsed})
             ' The cast yields Nothing when no dataset comes back, so an empty answer must be
@@ -332,7 +332,7 @@ Namespace ParticipantServices
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/GetSignature", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
-        <CompressionSoapExtensionAttributeAttribute()> _
+        <CompressionSoapExtensionAttribute()> _
         Public Function GetSignature(ByVal householdid As String, ByVal userid As String) As String
             ' No element name is given, so the lower-case parameter names become the element names
             ' in the request. Renaming them changes what the service receives.
@@ -369,7 +369,7 @@ Namespace ParticipantServices
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/IsProgramInUse", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
-        <CompressionSoapExtensionAttributeAttribute()> _
+        <CompressionSoapExtensionAttribute()> _
         Public Function IsProgramInUse(ByVal programId As Integer, ByVal organizationId As Integer, ByVal programLevel As String) As String
             ' The answer is a String, not a Boolean, so callers must interpret the text rather
             ' than test it for True.
@@ -406,7 +406,7 @@ Namespace ParticipantServices
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://localhost/Wic.Services/ParticipantServices/HasChangeInRiskfactors", RequestNamespace:="http://localhost/Wic.Services/ParticipantServices", ResponseNamespace:="http://localhost/Wic.Services/ParticipantServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
-        <CompressionSoapExtensionAttributeAttribute()> _
+        <CompressionSoapExtensionAttribute()> _
         Public Function HasChangeInRiskfactors(ByVal statewicid As String) As String
             ' The lower-case parameter name is also the element name sent to the service, so
             ' renaming it changes the request.

@@ -10,10 +10,6 @@ Imports System.Xml.Serialization
 
 Namespace ParticipantServices
     
-    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
-     System.Web.Services.WebServiceBindingAttribute(Name:="ParticipantServicesSoap", [Namespace]:="http://localhost/Wic.Services/ParticipantServices"),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class ParticipantServices
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         

@@ -27,7 +27,7 @@ Namespace VendorServices
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetMonitoringEventsWithViolation"& _ 
             "s", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtension()>  _
+         CompressionSoapExtension()>  _
         Public Function GetMonitoringEventsWithViolations(ByVal VendorID As String, ByVal ParentID As Integer, ByVal ContractStart As Date, ByVal ContractEnd As Date) As System.Data.DataSet
             ' Invoke finds the SOAP description by this method name on the proxy class. The string
             ' must equal the name of the attributed Public Function above, and the array must list
@@ -99,7 +99,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetViolationSummaryByClass", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtension()>  _
+         CompressionSoapExtension()>  _
         Public Function GetViolationSummaryByClass(ByVal VendorID As String, ByVal ContractStart As Date, ByVal ContractEnd As Date) As System.Data.DataSet
             ' The three arguments follow the order of GetViolationSummaryByClass's parameters, and
             ' unlike GetMonitoringEventsWithViolations no parent ID is sent.
@@ -145,7 +145,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/AddVendorFineAssociatedViolations", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtension()>  _
+         CompressionSoapExtension()>  _
         Public Function AddVendorFineAssociatedViolations(ByVal VendorID As String) As System.Data.DataSet
             ' The string must match the method name used in the SOAP action above, or no method
             ' description is found.
@@ -188,7 +188,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetViolationsByFineID", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtension()>  _
+         CompressionSoapExtension()>  _
         Public Function GetViolationsByFineID(ByVal FineID As Integer) As System.Data.DataSet
             ' FineID is a value type, so it always goes on the wire as a number, and zero or a
             ' negative value is sent as is.
@@ -229,7 +229,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetVendorFineByID", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtension()>  _
+         CompressionSoapExtension()>  _
         Public Function GetVendorFineByID(ByVal FineID As Integer) As String
             ' The response arrives as a plain string. Any structure inside it is left for the
             ' caller to parse.
@@ -272,7 +272,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveVendorFine", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtension()>  _
+         CompressionSoapExtension()>  _
         Public Function SaveVendorFine(ByVal Startdate As Date, ByVal ParentId As Integer, ByVal IsEvent As Boolean, ByVal FineXml As String, ByVal FineViolItemsXml As String) As Object
             ' FineXml and FineViolItemsXml travel as string values. The serializer escapes any
             ' markup in them, so the server receives text, not nested XML elements.
@@ -319,7 +319,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetVendorAverageSales", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtension()>  _
+         CompressionSoapExtension()>  _
         Public Function GetVendorAverageSales(ByVal VendorID As String, ByVal ToDate As Date, ByVal Months As Integer) As System.Data.DataSet
             ' Months is sent as given, with no client-side range check.
             Dim results() As Object = Me.Invoke("GetVendorAverageSales", New Object() {VendorID, ToDate, Months})
@@ -361,7 +361,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetCivilMoneyPenaltyByID", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtension()>  _
+         CompressionSoapExtension()>  _
         Public Function GetCivilMoneyPenaltyByID(ByVal CMPID As Integer) As String
             ' Only the penalty ID is sent. A string is returned, which may be Nothing when the
             ' response is empty.
@@ -402,7 +402,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveCivilMoneyPenalty", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtension()>  _
+         CompressionSoapExtension()>  _
         Public Function SaveCivilMoneyPenalty(ByVal StartDate As Date, ByVal ParentId As Integer, ByVal IsEvent As Boolean, ByVal CMPXml As String) As String
             ' CMPXml is sent as an escaped string, as with the fine XML in SaveVendorFine.
             Dim results() As Object = Me.Invoke("SaveCivilMoneyPenalty", New Object() {StartDate, ParentId, IsEvent, CMPXml})
@@ -444,7 +444,7 @@ Namespace VendorServices
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveClaim", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Compression.CompressionSoapExtension()>  _
+         CompressionSoapExtension()>  _
         Public Function SaveClaim(ByVal Startdate As Date, ByVal Description As String, ByVal Claim As String) As Object
             ' Description and Claim are both strings, so this array order alone decides which
             ' value fills which request element.

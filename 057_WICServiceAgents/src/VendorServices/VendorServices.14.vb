@@ -33,7 +33,7 @@ Namespace VendorServices
         ''' updating the strings makes the lookup fail at run time.
         ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/DeleteAndCreateNewActivity", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function DeleteAndCreateNewActivity(ByVal Activity As String, ByVal Type As FollowupActivitiesTypeEnum, ByVal NewParentID As Integer, ByVal IsEvent As Boolean) As String
             ' Array values are bound to this method's parameters by position, so reordering either
             ' the array or the parameter list puts values under the wrong request elements. Type
@@ -97,7 +97,7 @@ Namespace VendorServices
         ''' The order of the two attributes has no effect. Both are read from this method for the
         ''' sync, Begin and Async paths.
         ''' </summary>
-        <Wic.CompressionSoapExtensionAttribute(),  _
+        <CompressionSoapExtensionAttribute(),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/DeleteEventFollowupByActivityID", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Sub DeleteEventFollowupByActivityID(ByVal FollowupActivityID As Integer, ByVal Type As Integer)
             ' The operation returns nothing, so the results of Invoke are not read. Type here is a
@@ -143,7 +143,7 @@ Namespace VendorServices
         ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/AddVendorClaimAssociatedVio"& _ 
             "lations", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function AddVendorClaimAssociatedViolations(ByVal VendorID As String) As DataSet
             Dim results() As Object = Me.Invoke("AddVendorClaimAssociatedViolations", New Object() {VendorID})
             Return CType(results(0),DataSet)
@@ -180,7 +180,7 @@ Namespace VendorServices
             End If
         End Sub
         
-        <Wic.CompressionSoapExtensionAttribute(),  _
+        <CompressionSoapExtensionAttribute(),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveVendorClaim", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function SaveVendorClaim(ByVal Startdate As Date, ByVal Description As String, ByVal Claim As String, ByVal ClaimItems As String) As Object
             ' Startdate is serialized as an XML dateTime. The string arguments are sent as text
@@ -221,7 +221,7 @@ Namespace VendorServices
             End If
         End Sub
         
-        <Wic.CompressionSoapExtensionAttribute(),  _
+        <CompressionSoapExtensionAttribute(),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetViolationsByClaimID", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function GetViolationsByClaimID(ByVal ClaimID As Integer) As DataSet
             ' ClaimID is sent as an integer element. No range check is made here, so zero or
@@ -258,7 +258,7 @@ Namespace VendorServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetVendorClaimByID", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
-         Wic.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetVendorClaimByID(ByVal ClaimID As Integer) As String
             Dim results() As Object = Me.Invoke("GetVendorClaimByID", New Object() {ClaimID})
             Return CType(results(0),String)
@@ -291,7 +291,7 @@ Namespace VendorServices
             End If
         End Sub
         
-        <Wic.CompressionSoapExtensionAttribute(),  _
+        <CompressionSoapExtensionAttribute(),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetVendorMonthlyAverageSales", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function GetVendorMonthlyAverageSales(ByVal VendorID As String, ByVal Currentdate As Date) As DataSet
             ' VendorID is a string and Currentdate a dateTime. Both are passed in this order,
@@ -327,7 +327,7 @@ Namespace VendorServices
             End If
         End Sub
         
-        <Wic.CompressionSoapExtensionAttribute(),  _
+        <CompressionSoapExtensionAttribute(),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetEBTComplianceBuyParticipants", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function GetEBTComplianceBuyParticipants() As DataTable
             ' The operation takes no parameters, so an empty argument array is passed (upper bound
@@ -369,7 +369,7 @@ Namespace VendorServices
             End If
         End Sub
         
-        <Wic.CompressionSoapExtensionAttribute(),  _
+        <CompressionSoapExtensionAttribute(),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetComplianceBuyParticipants", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function GetComplianceBuyParticipants() As DataTable
             ' GetComplianceBuyParticipants and GetEBTComplianceBuyParticipants are separate
@@ -406,7 +406,7 @@ Namespace VendorServices
             End If
         End Sub
         
-        <Wic.CompressionSoapExtensionAttribute(),  _
+        <CompressionSoapExtensionAttribute(),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetComplianceBuyInvestigators", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function GetComplianceBuyInvestigators() As DataTable
             ' Parameterless, like the participant lists. The result is a whole DataTable rather
@@ -442,7 +442,7 @@ Namespace VendorServices
             End If
         End Sub
         
-        <Wic.CompressionSoapExtensionAttribute(),  _
+        <CompressionSoapExtensionAttribute(),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetComplianceBuyInvestigatorBy"& _ 
             "ID", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function GetComplianceBuyInvestigatorByID(ByVal InvestigatorID As Integer) As DataTable

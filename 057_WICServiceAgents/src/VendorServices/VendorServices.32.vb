@@ -29,7 +29,7 @@ Namespace VendorServices
         ''' parameter therefore changes the message the server receives.
         ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveActionDates", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveActionDates(ByVal ActionDates As String) As String
             ' Invoke finds this method's SOAP metadata by the name string, so the string must
             ' equal the method's own name. Renaming one without the other fails only at run time.
@@ -82,7 +82,7 @@ Namespace VendorServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetSignaturePage", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetSignaturePage(ByVal signaturePageId As Integer) As String
             Dim results() As Object = Me.Invoke("GetSignaturePage", New Object() {signaturePageId})
             Return CType(results(0),String)
@@ -121,7 +121,7 @@ Namespace VendorServices
         ''' one side cannot change it alone.
         ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveSignaturePage", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveSignaturePage(ByVal signaturePageXml As String, ByVal parentId As String, ByVal isEvent As Boolean, ByVal activityDate As Date) As String
             ' Values bind to the declared parameters by position, so the array order must match
             ' the signature exactly. Swapping two String arguments would go unnoticed by the
@@ -158,7 +158,7 @@ Namespace VendorServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetDenial", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetDenial(ByVal denialId As Integer) As String
             Dim results() As Object = Me.Invoke("GetDenial", New Object() {denialId})
             Return CType(results(0),String)
@@ -192,7 +192,7 @@ Namespace VendorServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveDenial", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveDenial(ByVal startDate As Date, ByVal parentId As Integer, ByVal isEvent As Boolean, ByVal denialString As String, ByVal isNewApplicant As Boolean) As String
             ' startDate is serialized together with its DateTimeKind. A Local value carries the
             ' client's UTC offset, a Utc value ends in Z, and an Unspecified value carries no
@@ -232,7 +232,7 @@ Namespace VendorServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveApplicationWizard", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveApplicationWizard(ByVal vendorInfo As String, ByVal parentId As Integer, ByVal isEvent As Boolean, ByVal activityDate As Date) As String
             ' vendorInfo comes first here, while the other save operations with parentId and
             ' isEvent start with startDate. Copy each argument list from its own signature rather
@@ -269,7 +269,7 @@ Namespace VendorServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetHearing", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetHearing(ByVal hearingId As Integer) As String
             Dim results() As Object = Me.Invoke("GetHearing", New Object() {hearingId})
             Return CType(results(0),String)
@@ -303,7 +303,7 @@ Namespace VendorServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveHearingEvent", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveHearingEvent(ByVal startDate As Date, ByVal description As String, ByVal hearing As String) As String
             ' SaveHearingEvent sends no parentId or isEvent. Those belong to SaveHearingFollowup,
             ' which takes hearing as its last argument.
@@ -339,7 +339,7 @@ Namespace VendorServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/SaveHearingFollowup", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function SaveHearingFollowup(ByVal startDate As Date, ByVal parentId As Integer, ByVal isEvent As Boolean, ByVal hearing As String) As String
             ' Same positional rule: startDate, parentId, isEvent, hearing. Reordering the
             ' parameters means changing the signature, the array and the server contract together.
@@ -375,7 +375,7 @@ Namespace VendorServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetAppeal", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetAppeal(ByVal appealId As Integer) As String
             Dim results() As Object = Me.Invoke("GetAppeal", New Object() {appealId})
             Return CType(results(0),String)
@@ -409,7 +409,7 @@ Namespace VendorServices
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/VendorServices/GetApplicationSurveys", RequestNamespace:="http://Localhost/Wic.Services/VendorServices", ResponseNamespace:="http://Localhost/Wic.Services/VendorServices", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped), _
-         Wic.ServiceAgents.VendorServices.CompressionSoapExtensionAttribute()>  _
+         CompressionSoapExtensionAttribute()>  _
         Public Function GetApplicationSurveys() As String
             ' New Object(-1) {} is a zero-length array, because in Visual Basic the bound is the
             ' last index. The operation takes no arguments, so the request element is empty.

@@ -8,6 +8,11 @@ Namespace WIC.Common
         ''' </summary>
         Public Enum EBTIssuanceReturnCode
             EBTUnknownError = -1
+            Success = 0
+            CommunicationError = 1
+            DTError = 2
+            UnknownError = 3
+            ProcedureError = 4
         End Enum
 
         ''' <summary>
