@@ -186,7 +186,7 @@ Public Class Form
                 HandleSystemException(Ex, TitleText)
             End If
         ElseIf TypeOf (Ex) Is BusinessObjectException Then
-            HandleBusinessObjectException(CType(Ex, DRALENIA.BPDS.DataAccess.BusinessObjectException), TitleText)
+            HandleBusinessObjectException(CType(Ex, DRALENIA.BPDS.BusinessObjectException), TitleText)
         Else
             HandleSystemException(Ex, TitleText)
         End If
