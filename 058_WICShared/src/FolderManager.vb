@@ -14,6 +14,12 @@ Public NotInheritable Class FolderManager
 		Prescreening
 		VendorFolder
 		ParticipantList
+		' Names the callers use: the vendor list opens the vendor folders, the waiting list manager
+		' opens household members' folders, batch issue resolution is a form of the participant list.
+		VendorList = VendorFolder
+		HouseHold = WaitingListManager
+		ClinicAdminForm = ParticipantList
+		MasterCalendar = 6
 	End Enum
 
 	Private Sub New()

@@ -369,12 +369,12 @@ Namespace Security
 
             ' GetUserProfile below needs service credentials. When none exist they are built from
             ' the user stored at login, and that user becomes the thread principal.
-            If ServiceInstance.SystemServices().Credentials Is Nothing Then
+            If ServiceAgents.ServiceInstance.SystemServices().Credentials Is Nothing Then
                 System.Threading.Thread.CurrentPrincipal = StaffMemberFactory.Create(authManager.CurrentUser)
-                ServiceInstance.SystemServices().Credentials = CredentialProvider.GetCredentials(CType(Thread.CurrentPrincipal.Identity, IUser))
+                ServiceAgents.ServiceInstance.SystemServices().Credentials = CredentialProvider.GetCredentials(CType(Thread.CurrentPrincipal.Identity, IUser))
             End If
 
-            xmlTranslator.fromXML(ServiceInstance.SystemServices().GetUserProfile(UserId), CType(profile, BusinessObject))
+            xmlTranslator.fromXML(ServiceAgents.ServiceInstance.SystemServices().GetUserProfile(UserId), CType(profile, BusinessObject))
             ' The stored password is moved to OldPassword before the new one is set, and the
             ' change-at-next-login flag is cleared.
             profile.OldPassword = profile.Password
@@ -475,7 +475,7 @@ Namespace Security
         Private Shared Function ValidatePassword(ByVal givenPassword As String, ByVal userRecord As IUser) As Boolean
             Dim key As String = String.Empty
             Dim passwordCheck As String = String.Empty
-            Utilities.GetParts(key, passwordCheck)
+            Common.Utilities.GetParts(key, passwordCheck)
 
             Dim cryptoProvider As New CryptographicProvider()
             ' Convert given Password to encrypted format.
@@ -494,7 +494,7 @@ Namespace Security
         Public Function Encrypt(ByVal GivenString As String) As String
             Dim key As String = String.Empty
             Dim passwordCheck As String = String.Empty
-            Utilities.GetParts(key, passwordCheck)
+            Common.Utilities.GetParts(key, passwordCheck)
 
             Dim cryptoProvider As New CryptographicProvider()
             ' Convert given Password to encrypted format.

@@ -6,5 +6,14 @@ Namespace Settings
         Check = 1
         Document = 2
         Report = 3
+        Checks = Check
+        Documents = Document
+        Reports = Report
+        PrinterType_Report = Report
+        REPORT_PRINTER = Report
+        ' Checks go to the impact printer, documents to the laser, reports (the default) on letter paper.
+        DefaultImpact = Check
+        DefaultLaser = Document
+        DefaultLetter = Report
     End Enum
 End Namespace
