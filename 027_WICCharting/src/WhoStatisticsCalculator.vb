@@ -53,6 +53,8 @@ Public Class WhoStatisticsCalculator
     Enum GenderTypeEnum
         gtMale = 1
         gtFemale
+        Boy = gtMale
+        Girl = gtFemale
     End Enum
 
 #End Region

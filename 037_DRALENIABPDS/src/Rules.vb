@@ -23,4 +23,12 @@ Public Class Rules
         Add(New Rule(level, message, errorCode, propertyName))
     End Sub
 
+    Public Sub Add(ByVal ex As Exception)
+        Add(New Rule(Rule.LevelTypeEnum.ltError, ex.Message))
+    End Sub
+
+    Public Sub Add(ByVal rules As Rules)
+        MyBase.AddRange(rules)
+    End Sub
+
 End Class

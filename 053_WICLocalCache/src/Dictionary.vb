@@ -467,6 +467,30 @@ Public Class Dictionary
         BloodWorkExcp = dcReasonBloodworkNotCollected
         WICStatus = dcStatus
         FoodInstrumentBankExceptionReason = dcBankExceptionReason
+        Month = dcMONTH
+        Months = dcMONTH
+        MonthsOfYear = dcMONTH
+        CalendarMonth = dcMONTH
+        State = dcState
+        States = dcState
+        Titles = dcContactTitle
+        Salutations = dcSalutation
+        Suffixes = dcSuffix
+        ContactTypes = dcContactType
+        ApplicationArea = dcApplicationAreaCode
+        Application_Area = dcApplicationAreaCode
+        Note_Subject = dcNoteSubject
+        Goal_Infant = dcInfantGoal
+        Goal_Child = dcChildGoal
+        Goal_PreGnmt = dcWomanGoal
+        Goal_Result_Code = dcGoalResult
+        ProofOfIncome = dcIncomeProof
+        IncomeVerificationType = dcIncomeProof
+        BankingExceptionReason = dcBankExceptionReason
+        ExceptionReason = dcBankExceptionReason
+        AcceptedBankExceptions = dcBankExceptionReason
+        ExceptionAction = dcBankExceptionAction
+        wic_participant_initial_contact_type_xlat_table = dcInitialContactType
     End Enum
 
     Private Shared m_ReferenceDictionary As DataView

@@ -274,6 +274,20 @@ Public Class LocalReferenceData
         tWHOWtAge = WHOWtAge
         tWHOLgthAge = WHOLgthAge
         tWHOWeightLength = WHOWeightLength
+        Agencies = Agency
+        REF_AGENCY = Agency
+        ServiceSites = ServiceSite
+        REF_SERVICE_SITE = ServiceSite
+        tblFoodDistributionItem = FoodDistributionItem
+        FoodDistributionItems = FoodDistributionItem
+        PriorityPerWicStatusItem = PriorityPerWicStatus
+        Race_Ethnicity = RaceEthnicity
+        lWicRaceEthnicity = RaceEthnicity
+        RiskFactor = RiskfactorReference
+        Topic = EducationTopic
+        lWicStatus = WicStatus
+        xlat_wic_status_codes = WicStatus
+        lrteCounty = County
     End Enum
 
     Private mDataPath As String

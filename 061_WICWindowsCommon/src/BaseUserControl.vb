@@ -138,7 +138,7 @@ Public Class BaseUserControl
     ''' read-only TextBoxBase counts as not enabled. Control.Visible is False while any parent
     ''' is hidden, so a control inside a hidden container is never required.
     ''' </summary>
-    Protected Overridable Property IsRequired(ByVal oControl As Control) _
+    Default Protected Overridable Property IsRequired(ByVal oControl As Control) _
         As Boolean
         Get
             Dim blnEnabled As Boolean

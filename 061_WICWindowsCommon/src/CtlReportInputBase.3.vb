@@ -625,7 +625,7 @@ Partial Public Class CtlReportInputBase
             cboGrantee.DataSource = Nothing
             Dim strGrantees As String
             Dim aGranteesDataSet As New WIC.Utilities.Grantee(New WIC.Utilities.dsGrantee)
-            strGrantees = ServiceInstance.SystemServices().GetGrantee()
+            strGrantees = WIC.ServiceAgents.ServiceInstance.SystemServices().GetGrantee()
             Dim txtReader As StringReader
             Dim oDsTrans As New DataSetTranslator
             ' The raw reply goes through CheckForException before ReadXml parses it.
@@ -661,7 +661,7 @@ Partial Public Class CtlReportInputBase
 
 #Region "LoadGranteeAgencies"
     Private Function LoadGranteeAgencies() As GranteeClinics
-        Dim result As String = ServiceInstance.SystemServices().GetAllGranteeClinics()
+        Dim result As String = WIC.ServiceAgents.ServiceInstance.SystemServices().GetAllGranteeClinics()
         Return CType(ObjectTranslator.fromXML(result, GetType(GranteeClinics)), GranteeClinics)
 
     End Function

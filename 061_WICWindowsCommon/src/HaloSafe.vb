@@ -222,7 +222,7 @@ Public Class HaloSafe
                 Next row
 
                 'Add the widths of the Combo margins and padding
-                newWidth = CInt(neededSize) + Me.Margin.Horizontal + Me.Padding.Width
+                newWidth = CInt(neededSize) + Me.Margin.Horizontal + Me.Padding.Horizontal
             Catch ex As Exception
                 Dim objThisForm As DRALENIA.BPDS.Windows.Forms.Form = GetParentForm()
                 If Not objThisForm Is Nothing Then

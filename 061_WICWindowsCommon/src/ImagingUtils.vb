@@ -79,7 +79,7 @@ Public Class ImagingUtils
         Dim lPosition As Long = 0
 
         Try
-            strFilepath = GetTemporaryFileName(Extension)
+            strFilepath = WIC.Common.Utilities.GetTemporaryFileName(Extension)
             ' An empty or Nothing stream still produces a zero-length file, so there is always
             ' something to open.
             If inStream Is Nothing OrElse inStream.Length = 0 Then
@@ -127,7 +127,7 @@ Public Class ImagingUtils
                                 ' The converted copy goes to a fresh temporary name and that
                                 ' copy is the one opened; failure to delete the original is
                                 ' ignored.
-                                strFilepath = GetTemporaryFileName(Extension)
+                                strFilepath = WIC.Common.Utilities.GetTemporaryFileName(Extension)
                                 MyEZTwainManager = New EZTwainManager
                                 MyEZTwainManager.ConvertToUniversalTiff(OldFilePath, strFilepath, 200.0, 150.0, 150.0)
                                 Try

@@ -24,8 +24,8 @@ Public Class PercentControl
     Private Const MIN As Decimal = 0
     Private Const WM_PASTE As Integer = &H302
 
-    <ComponentModel.DefaultValue(0.0F)> _
-    <ComponentModel.Browsable(True)> _
+    <System.ComponentModel.DefaultValue(0.0F)> _
+    <System.ComponentModel.Browsable(True)> _
     Public Property MinValue() As Decimal
         Get
             Return mMinValue
@@ -34,8 +34,8 @@ Public Class PercentControl
             mMinValue = Value
         End Set
     End Property
-    <ComponentModel.Browsable(True)> _
-    <ComponentModel.DefaultValue(1000.0F)> _
+    <System.ComponentModel.Browsable(True)> _
+    <System.ComponentModel.DefaultValue(1000.0F)> _
     Public Property MaxValue() As Decimal
         Get
             Return mMaxValue
@@ -45,8 +45,8 @@ Public Class PercentControl
         End Set
     End Property
 
-    <ComponentModel.DefaultValue(FORMSTRING)> _
-    <ComponentModel.Browsable(True)> Public Property FormatString() As String
+    <System.ComponentModel.DefaultValue(FORMSTRING)> _
+    <System.ComponentModel.Browsable(True)> Public Property FormatString() As String
         Get
             Return mFormatString
         End Get
@@ -57,7 +57,7 @@ Public Class PercentControl
         End Set
     End Property
 
-    <ComponentModel.Browsable(False)> _
+    <System.ComponentModel.Browsable(False)> _
     Public Property Value() As Decimal
         Get
             'Try to parse Decimal value from Value string of control,
@@ -81,7 +81,7 @@ Public Class PercentControl
     ''' <summary>
     ''' Assigning Text bypasses the character and range filter.
     ''' </summary>
-    <ComponentModel.Browsable(False)> Public Overrides Property Text() As String
+    <System.ComponentModel.Browsable(False)> Public Overrides Property Text() As String
         Get
             Return MyBase.Text
         End Get
@@ -89,8 +89,8 @@ Public Class PercentControl
             MyBase.Text = Value
         End Set
     End Property
-    <ComponentModel.Browsable(True)> _
-    <ComponentModel.DefaultValue(1)> _
+    <System.ComponentModel.Browsable(True)> _
+    <System.ComponentModel.DefaultValue(1)> _
     Public Shadows Property TextAlign() As HorizontalAlignment
         Get
             Return MyBase.TextAlign

@@ -70,7 +70,7 @@ Public Class frmBankReconciliation
     End Sub
 
     Private Sub btnExportToExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportToExcel.Click
-        Dim frm As Form = Nothing
+        Dim frm As System.Windows.Forms.Form = Nothing
         Try
             If DGV.RowCount = 0 Then
                 Exit Sub

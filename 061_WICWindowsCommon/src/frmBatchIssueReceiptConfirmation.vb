@@ -86,9 +86,9 @@ Public Class frmBatchIssueReceiptConfirmation
     Private Sub frmBatchIssueReceiptConfirmation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
-            If Utilities.ApplicationMode = Utilities.ApplicationModeType.LocalClinic Then
+            If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.LocalClinic Then
                 HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory + HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.WICLocalClinicMain, HelpIntegration.MainExecutableModeEnum.LocalClinic)
-            ElseIf Utilities.ApplicationMode = Utilities.ApplicationModeType.LocalAgency Then
+            ElseIf WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.LocalAgency Then
                 HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory + HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.WICLocalClinicMain, HelpIntegration.MainExecutableModeEnum.LocalAgency)
             End If
 
@@ -172,11 +172,11 @@ Public Class frmBatchIssueReceiptConfirmation
             ' below.
             Dim applicationMode As HelpIntegration.MainExecutableModeEnum = HelpIntegration.MainExecutableModeEnum.LocalClinic
 
-            If Utilities.ApplicationMode = Utilities.ApplicationModeType.LocalClinic Then
+            If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.LocalClinic Then
                 applicationMode = HelpIntegration.MainExecutableModeEnum.LocalClinic
-            ElseIf Utilities.ApplicationMode = Utilities.ApplicationModeType.LocalAgency Then
+            ElseIf WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.LocalAgency Then
                 applicationMode = HelpIntegration.MainExecutableModeEnum.LocalAgency
-            ElseIf Utilities.ApplicationMode = Utilities.ApplicationModeType.RemoteClinic Then
+            ElseIf WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.RemoteClinic Then
                 applicationMode = HelpIntegration.MainExecutableModeEnum.RemoteClinic
             End If
 
@@ -186,7 +186,7 @@ Public Class frmBatchIssueReceiptConfirmation
                                                                         "Scan a Document", _
                                                                         HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.WICLocalClinicMain, applicationMode), _
                                                                         "Clinic\Scan_a_Document_SCREEN.htm", _
-                                                                        WIC.ServiceAgents.Instance.SystemServicesAgent.GetMaxRequestLength * 0.75)
+                                                                        WIC.ServiceAgents.Instance.SystemServicesAgent.GetMaxRequestLength * 0.75, False)
 
                 scanDocument.rdoGrayScaleQuality.Checked = True
                 scanDocument.UseSinglePageMode = True

@@ -207,7 +207,7 @@ Partial Class frmDefaultPrinters
         Me.Controls.Add(Me.cboDocuments)
         Me.Controls.Add(Me.cboChecks)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
-        Me.HaloColor = System.Drawing.Color.FromArgb((CType((255, Byte), Integer)), (CType((128, Byte), Integer)), (CType((0, Byte), Integer)))
+        Me.HaloColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmDefaultPrinters"

@@ -40,7 +40,7 @@ Public Class frmEditCommunicationTemplate
       HelpProvider1.SetHelpKeyword(Me, "18600")
 
       Dim oCommunicationData As WIC.Utilities.CommunicationData
-      oCommunicationData = ServiceInstance.SystemServices.GetCommunicationData(mCommunicationTemplateID)
+      oCommunicationData = WIC.ServiceAgents.Instance.SystemServicesAgent.GetCommunicationData(mCommunicationTemplateID)
 
       ' If no data is returned, the fields stay empty and only the template ID is kept.
       If Not (oCommunicationData Is Nothing) Then
@@ -89,7 +89,7 @@ Public Class frmEditCommunicationTemplate
       End With
       xmlStr = WIC.Common.Utilities.FromObjectToXML(oCommunicationData)
 
-      saveResult = ServiceInstance.SystemServices.SaveCommunicationData(xmlStr)
+      saveResult = WIC.ServiceAgents.ServiceInstance.SystemServices.SaveCommunicationData(xmlStr)
 
       strResult = CStr(WIC.Common.Utilities.FromXMLToObject(saveResult, GetType(String)))
       Me.DialogResult = DialogResult.OK

@@ -23,7 +23,7 @@ Partial Class frmOutreachListingDialog
         Me.lblCounty = New System.Windows.Forms.Label
         Me.cboCounty = New System.Windows.Forms.ComboBox
         Me.lblZIP = New System.Windows.Forms.Label
-        Me.umeZIP = New Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEditControl
+        Me.umeZIP = New WIC.Windows.Common.UltraMaskedEditControl
         Me.CtlReportDestination = New WIC.Windows.Common.ctlReportDestination
         Me.CtlAddressLabels = New WIC.Windows.Common.ctlAddressLabels
         Me.btnOK = New System.Windows.Forms.Button
@@ -135,7 +135,7 @@ Partial Class frmOutreachListingDialog
     Friend WithEvents lblCounty As System.Windows.Forms.Label
     Friend WithEvents cboCounty As System.Windows.Forms.ComboBox
     Friend WithEvents lblZIP As System.Windows.Forms.Label
-    Friend WithEvents umeZIP As Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEditControl
+    Friend WithEvents umeZIP As WIC.Windows.Common.UltraMaskedEditControl
     Public WithEvents CtlReportDestination As WIC.Windows.Common.ctlReportDestination
     Public WithEvents CtlAddressLabels As WIC.Windows.Common.ctlAddressLabels
     Friend WithEvents btnOK As System.Windows.Forms.Button

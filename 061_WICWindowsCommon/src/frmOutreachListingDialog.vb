@@ -261,7 +261,7 @@ Public Class frmOutreachListingDialog
                 strZIP = umeZIP.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw)
             End If
 
-            strOutreachAgencies = ServiceInstance.ParticipantServices.GetOutreachAgencies(strCountyCode, strZIP)
+            strOutreachAgencies = WIC.ServiceAgents.ServiceInstance.ParticipantServices.GetOutreachAgencies(strCountyCode, strZIP)
 
             dte = New Translator
             ' A fresh collection is made on each OK, so results from an earlier try are not kept

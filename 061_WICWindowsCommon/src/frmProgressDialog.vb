@@ -79,7 +79,7 @@ Public Class frmProgressDialog
             Me.BackgroundWorker.RunWorkerAsync()
             Return MyBase.ShowDialog()
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
@@ -93,7 +93,7 @@ Public Class frmProgressDialog
             Me.BackgroundWorker.RunWorkerAsync()
             Return MyBase.ShowDialog(owner)
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
@@ -150,7 +150,7 @@ Public Class frmProgressDialog
                 Me.BackgroundWorker.CancelAsync()
             End If
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -164,7 +164,7 @@ Public Class frmProgressDialog
                 e.Cancel = True
             End If
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -181,7 +181,7 @@ Public Class frmProgressDialog
                 Me.SetLabel(CStr(e.Result))
             End If
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -191,7 +191,7 @@ Public Class frmProgressDialog
                 Me.SetLabel(CStr(e.Result))
             End If
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -201,7 +201,7 @@ Public Class frmProgressDialog
                 Me.SetLabel(CStr(e.Result))
             End If
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -211,7 +211,7 @@ Public Class frmProgressDialog
                 Me.SetLabel(CStr(e.Result))
             End If
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -219,7 +219,7 @@ Public Class frmProgressDialog
         Try
             ' Errors raised while a cancellation is pending are not shown.
             If Not Me.mBackgroundWorker.CancellationPending Then
-                frmProgressDialog.HandleException(ex, Me.Text)
+                Me.HandleException(ex, Me.Text)
             End If
         Finally
         End Try
@@ -231,7 +231,7 @@ Public Class frmProgressDialog
                 Me.SetLabel(CStr(e.Result))
             End If
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -242,7 +242,7 @@ Public Class frmProgressDialog
             End If
             Me.SetProgress(1, e.ProgressPercentage)
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -252,7 +252,7 @@ Public Class frmProgressDialog
                 Me.SetLabel(CStr(e.Result))
             End If
         Catch ex As Exception
-            frmProgressDialog.HandleException(ex, Me.Text)
+            Me.HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -287,7 +287,7 @@ Public Class frmProgressDialog
             End If
         Catch ex As Exception
             ' Errors are reported only for runs that were not cancelled.
-            If Not e.Cancelled Then frmProgressDialog.HandleException(ex, Me.Text)
+            If Not e.Cancelled Then Me.HandleException(ex, Me.Text)
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try

@@ -461,7 +461,7 @@ Partial Public Class frmReportDialogWithMonthYear
                 nudYear.Value = DateTime.Now.Year
             Else
                 Dim lTranslator As New Translator()
-                lTranslator.fromXML(ServiceInstance.SystemServices().GetProcessControlInfo(), CType(oProcssControl, Object))
+                lTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.SystemServices().GetProcessControlInfo(), CType(oProcssControl, Object))
                 'Create the current YYYY Year 
                 If (Me.IsCloseOutDate = True) Then
                     Me.nudYear.Value = oProcssControl.CloseMonthEndDate.Year

@@ -99,7 +99,7 @@ Public Class frmReportDialogWithMonthYearRange
             Else
                 lProcessControl = New ProcessControl
                 lTranslator = New Translator
-                lTranslator.fromXML(ServiceInstance.SystemServices.GetProcessControlInfo(), lProcessControl)
+                lTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.SystemServices.GetProcessControlInfo(), lProcessControl)
                 nudYearBegin.Value = CType(lProcessControl.CalendarCurrentQtrStopDate.Year, Integer)
                 nudYearEnd.Value = CType(lProcessControl.CalendarCurrentQtrStopDate.Year, Integer)
             End If

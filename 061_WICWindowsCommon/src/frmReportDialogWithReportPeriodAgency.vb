@@ -146,7 +146,7 @@ Public Class frmReportDialogWithReportPeriodAgency
             Me.LoadMonths()
 
             'Loads process control
-            sox.fromXML(ServiceInstance.SystemServices.GetProcessControlInfo, CType(mProcessControl, Object))
+            sox.fromXML(WIC.ServiceAgents.ServiceInstance.SystemServices.GetProcessControlInfo, CType(mProcessControl, Object))
 
             'Sets the current date
             nudYear.Value = mProcessControl.CurrentMonthEndDate.Year

@@ -44,18 +44,18 @@ Partial Class frmScanDocument
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.btnOK = New DRALENIA.BPDS.Windows.Forms.ButtonControl
-        Me.btnCancel = New DRALENIA.BPDS.Windows.Forms.ButtonControl
+        Me.btnOK = New WIC.Windows.Common.ButtonControl
+        Me.btnCancel = New WIC.Windows.Common.ButtonControl
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
-        Me.grpScanQuality = New DRALENIA.BPDS.Windows.Forms.GroupBoxControl
-        Me.rdoGrayScaleQuality = New DRALENIA.BPDS.Windows.Forms.RadioButtonControl
-        Me.rdoPrintQuality = New DRALENIA.BPDS.Windows.Forms.RadioButtonControl
-        Me.rdoImageQuality = New DRALENIA.BPDS.Windows.Forms.RadioButtonControl
-        Me.rdoHandwrittenQuality = New DRALENIA.BPDS.Windows.Forms.RadioButtonControl
-        Me.rdoDraftQuality = New DRALENIA.BPDS.Windows.Forms.RadioButtonControl
-        Me.grpScanLocation = New DRALENIA.BPDS.Windows.Forms.GroupBoxControl
-        Me.rdoScanFromFeeder = New DRALENIA.BPDS.Windows.Forms.RadioButtonControl
-        Me.rdoScanFromTray = New DRALENIA.BPDS.Windows.Forms.RadioButtonControl
+        Me.grpScanQuality = New WIC.Windows.Common.GroupBoxControl
+        Me.rdoGrayScaleQuality = New WIC.Windows.Common.RadioButtonControl
+        Me.rdoPrintQuality = New WIC.Windows.Common.RadioButtonControl
+        Me.rdoImageQuality = New WIC.Windows.Common.RadioButtonControl
+        Me.rdoHandwrittenQuality = New WIC.Windows.Common.RadioButtonControl
+        Me.rdoDraftQuality = New WIC.Windows.Common.RadioButtonControl
+        Me.grpScanLocation = New WIC.Windows.Common.GroupBoxControl
+        Me.rdoScanFromFeeder = New WIC.Windows.Common.RadioButtonControl
+        Me.rdoScanFromTray = New WIC.Windows.Common.RadioButtonControl
         Me.grpScanQuality.SuspendLayout()
         Me.grpScanLocation.SuspendLayout()
         Me.SuspendLayout()

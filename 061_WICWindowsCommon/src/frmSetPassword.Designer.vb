@@ -17,24 +17,24 @@ Partial Class frmSetPassword
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
-    Friend WithEvents txtCurrentPassword As WIC.Windows.Forms.TextBoxControl
-    Friend WithEvents lblCurrentPassword As WIC.Windows.Forms.LabelControl
-    Friend WithEvents btnCancel As WIC.Windows.Forms.ButtonControl
-    Friend WithEvents btnOK As WIC.Windows.Forms.ButtonControl
+    Friend WithEvents txtCurrentPassword As WIC.Windows.Common.TextBoxControl
+    Friend WithEvents lblCurrentPassword As WIC.Windows.Common.LabelControl
+    Friend WithEvents btnCancel As WIC.Windows.Common.ButtonControl
+    Friend WithEvents btnOK As WIC.Windows.Common.ButtonControl
     Friend WithEvents txtConfirmNewPassword As Wic.Windows.Common.MaskableTextBox
     Friend WithEvents txtNewPassword As Wic.Windows.Common.MaskableTextBox
-    Friend WithEvents lblConfirmNewPassword As WIC.Windows.Forms.LabelControl
-    Friend WithEvents lblNewPassword As WIC.Windows.Forms.LabelControl
+    Friend WithEvents lblConfirmNewPassword As WIC.Windows.Common.LabelControl
+    Friend WithEvents lblNewPassword As WIC.Windows.Common.LabelControl
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Me.txtCurrentPassword = New WIC.Windows.Forms.TextBoxControl
-        Me.lblCurrentPassword = New WIC.Windows.Forms.LabelControl
-        Me.btnCancel = New WIC.Windows.Forms.ButtonControl
-        Me.btnOK = New WIC.Windows.Forms.ButtonControl
+        Me.txtCurrentPassword = New WIC.Windows.Common.TextBoxControl
+        Me.lblCurrentPassword = New WIC.Windows.Common.LabelControl
+        Me.btnCancel = New WIC.Windows.Common.ButtonControl
+        Me.btnOK = New WIC.Windows.Common.ButtonControl
         Me.txtConfirmNewPassword = New Wic.Windows.Common.MaskableTextBox
         Me.txtNewPassword = New Wic.Windows.Common.MaskableTextBox
-        Me.lblConfirmNewPassword = New WIC.Windows.Forms.LabelControl
-        Me.lblNewPassword = New WIC.Windows.Forms.LabelControl
+        Me.lblConfirmNewPassword = New WIC.Windows.Common.LabelControl
+        Me.lblNewPassword = New WIC.Windows.Common.LabelControl
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
         Me.SuspendLayout()
         '

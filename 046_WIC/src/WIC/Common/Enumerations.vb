@@ -68,6 +68,11 @@ Public Enum CallingModuleTypeEnum
     cmtCAS
     cmtSO
     cmtAA
+    CaseManagement = cmtClinic
+    WICCashierModule = cmtFinancial
+    InstrumentManagement = cmtCAS
+    ReportManagement = cmtSO
+    ServerAdmin = cmtAA
 End Enum
 
 <Serializable()> _
@@ -78,6 +83,11 @@ Public Enum MonthFrequencyEnum
     TwoMonths = 1
     FourMonths = 2
     AllMonths = 3
+    ' Quarterly shows four months of the year (3, 6, 9, 12), semi-annual two (3, 9).
+    Quarterly = FourMonths
+    tQuarterly = FourMonths
+    SemiAnnual = TwoMonths
+    tBiYearly = TwoMonths
 End Enum
 
 Public Enum InvokedFromTypeEnum
@@ -172,6 +182,9 @@ Public Enum StateOfficeReportEnum
     Grantee = 4
     FoodCenter = 5
     AllAgenciesAllSites = 6
+    [Default] = All
+    Statewide = State
+    WicFoodCenter = FoodCenter
 End Enum
 
 ''' <summary>
@@ -189,6 +202,9 @@ Public Enum ParticipationSelectionCriteriaEnum
     ParticipatingForLastMonth
     Enrolled
     Participating
+    NotDefined = None
+    EnrolledTo = EnrolledForLastMonth
+    ParticipatingTo = ParticipatingForLastMonth
 End Enum
 
 <Serializable()> _
@@ -286,10 +302,20 @@ Public Enum CrystalReportTypeEnum
     Clinic_BreastfeedingInitiationReport
     SO_BreastfeedingInitiationReport
     Clinic_NoShowAppointment
+    InfantByPreventionMidCert
+    InfantByPreventionSummary
+    InfantBreastfeeding
 
 FoodCenterDistribution = DD_FoodCenterFoodDistributionReport
 AgencyFoodDistribution = DD_AgencyFoodDistributionReport
 StateFoodDistribution = DD_StateFoodDistributionReport
+FoodCenterToAgency = DD_FoodCenterFoodDistributionReport
+AgencyToProxy = DD_AgencyFoodDistributionReport
+StateToAgency = DD_StateFoodDistributionReport
+StateFoodDistributionReport = DD_StateFoodDistributionReport
+StateOffice = SO_StaffActivity
+MidCertificationAssessmentReportClinic = Clinic_MidCertificationAssessment
+CROneToOneParticipation = SO_MidCertificationAssessment
 End Enum
 
 Public Enum SqlExceptionNumberEnum

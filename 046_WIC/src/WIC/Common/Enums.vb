@@ -27,6 +27,7 @@ Namespace WIC.Common
             Scheduled = 1
             Completed = 2
             Missed = 3
+            Due = Scheduled
         End Enum
 
         ''' <summary>

@@ -26,6 +26,18 @@ Public Class HelpIntegration
         SystemAdministration
         VendorList
         WicOutreachLoanerProgram
+        WIC = ParticipantList
+        WicClient = ParticipantList
+        WBWIC = ParticipantList
+        WBLOCAL = ParticipantList
+        WICLocalClinicMain = ParticipantList
+        meWICData = ParticipantList
+        SO = ParticipantList
+        VIC = FinancialManagement
+        AFS_EXE = FinancialManagement
+        Banking = FinancialManagement
+        BPDSFISvc = FinancialManagement
+        WICTOOLS = ScheduleJobAdministration
     End Enum
 
     ''' <summary>
@@ -39,6 +51,21 @@ Public Class HelpIntegration
         State
         CheckIn
         CheckOut
+        LocalClinic = Clinic
+        RemoteClinic = Clinic
+        CASELOAD_MGMT = Clinic
+        LocalAgency = CAS
+        REPORTING = State
+        Normal = Any
+        NONE = Any
+        NA = Any
+        Main = Any
+        View = Any
+        Release = Any
+        Administration = Any
+        FAC = Any
+        FINANCIAL_MGMT = Any
+        memStandardMode = Any
     End Enum
 
 #End Region

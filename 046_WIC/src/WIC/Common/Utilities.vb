@@ -16,6 +16,12 @@ Namespace WIC.Common
             Clinic
             CAS
             State
+            LocalClinic = Clinic
+            RemoteClinic = Clinic
+            LOCALCACHE = Clinic
+            None = Clinic
+            LocalAgency = CAS
+            ScreeningOffice = State
         End Enum
 
         Public Enum LocalDBConnectionStatus
@@ -58,6 +64,12 @@ Namespace WIC.Common
         ''' </summary>
         Public Shared ReadOnly Property ApplicationModeString() As String
             Get
+                ' The enum gives these values other names too; ToString could give any of them.
+                Select Case mApplicationMode
+                    Case ApplicationModeType.Clinic : Return "Clinic"
+                    Case ApplicationModeType.CAS : Return "CAS"
+                    Case ApplicationModeType.State : Return "State"
+                End Select
                 Return mApplicationMode.ToString()
             End Get
         End Property
@@ -89,9 +101,9 @@ Namespace WIC.Common
             If args Is Nothing Then Exit Sub
             For Each arg As String In args
                 If arg Is Nothing Then Continue For
-                For Each mode As ApplicationModeType In [Enum].GetValues(GetType(ApplicationModeType))
-                    If String.Compare(arg.Trim(), mode.ToString(), StringComparison.OrdinalIgnoreCase) = 0 Then
-                        mApplicationMode = mode
+                For Each name As String In [Enum].GetNames(GetType(ApplicationModeType))
+                    If String.Compare(arg.Trim(), name, StringComparison.OrdinalIgnoreCase) = 0 Then
+                        mApplicationMode = CType([Enum].Parse(GetType(ApplicationModeType), name), ApplicationModeType)
                         Exit Sub
                     End If
                 Next

@@ -43,6 +43,8 @@ Namespace WIC.Common.Cryptography
             SHA256 = SHA256Managed
             SHA384Managed = 3
             SHA512Managed = 4
+            SHA1 = SHA1Managed
+            SHA512 = SHA512Managed
         End Enum
 
         Public Shared Function GetHashEngine(algorithm As HashEngine) As HashAlgorithm

@@ -1,5 +1,5 @@
 Imports WIC.Windows.Common
-Namespace Global.RALRIVEL.Windows.Common
+Namespace Global.WIC.Windows.Common
 ''' <summary>
 ''' Values run from zero in declaration order, so reordering renumbers them.
 ''' </summary>

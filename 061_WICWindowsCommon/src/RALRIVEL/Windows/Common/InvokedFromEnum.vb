@@ -1,5 +1,5 @@
 Imports WIC.Windows.Common
-Namespace Global.RALRIVEL.Windows.Common
+Namespace Global.WIC.Windows.Common
 ''' <summary>
 ''' Starts at 1, so a default zero value matches no member.
 ''' </summary>

@@ -1,5 +1,5 @@
 Imports WIC.Windows.Common
-Namespace Global.RALRIVEL.Windows.Common
+Namespace Global.WIC.Windows.Common
 ''' <summary>
 ''' yearly is zero and is therefore what an unset value holds.
 ''' </summary>

@@ -1,5 +1,5 @@
 Imports WIC.Windows.Common
-Namespace Global.RALRIVEL.Windows.Common
+Namespace Global.WIC.Windows.Common
 ''' <summary>
 ''' rtDetail is zero, so an unset report type reads as detail.
 ''' </summary>

@@ -1,5 +1,5 @@
 Imports WIC.Windows.Common
-Namespace Global.RALRIVEL.Windows.Common
+Namespace Global.WIC.Windows.Common
 ''' <summary>
 ''' Shares its name with the Windows Forms SelectionMode, so qualify it when both namespaces are
 ''' imported.

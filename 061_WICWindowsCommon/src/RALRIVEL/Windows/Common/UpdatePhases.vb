@@ -1,5 +1,5 @@
 Imports WIC.Windows.Common
-Namespace Global.RALRIVEL.Windows.Common
+Namespace Global.WIC.Windows.Common
 ''' <summary>
 ''' Complete is zero, so an unset phase reads as Complete.
 ''' </summary>
@@ -13,5 +13,7 @@ Public Enum UpdatePhases
     ReadytoApply
     Applying
     Finalizing
+    Standby
+    Completed = Complete
 End Enum
 End Namespace

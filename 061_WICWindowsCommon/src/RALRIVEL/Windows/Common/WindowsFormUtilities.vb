@@ -2,7 +2,7 @@ Imports WIC.Windows.Common
 Imports RALRIVEL.ServiceAgents
 Imports RALRIVEL.LocalCache
 
-Namespace Global.RALRIVEL.Windows.Common
+Namespace Global.WIC.Windows.Common
 Public Class WindowsFormUtilities
 
 #Region " Methods "
@@ -43,7 +43,7 @@ Public Class WindowsFormUtilities
         Dim NumericUpDownYear As NumericUpDown = CType(sender, NumericUpDown)
         ' Whether a non-digit key is accepted is left to IsNumericCharacter.
         If Not IsNumeric(e.KeyChar) Then
-            e.Handled = Not RALRIVEL.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar))
+            e.Handled = Not WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar))
         ElseIf Asc(e.KeyChar) <> Keys.Back Then
             'good ole 3 for length
             e.Handled = NumericUpDownYear.Text.Length > 3
@@ -70,7 +70,7 @@ Public Class WindowsFormUtilities
     Public Shared Sub DisplayErrorMessage(ByVal ex As Exception, ByVal TitleText As String)
         Dim ErrorMessage As String = ex.Message
         Try
-            Dim ErrorReferenceNumber As Integer = ServiceAgents.Instance.SystemServicesAgent.SaveExceptionLog(New RALRIVEL.Common.ExceptionLog(ex))
+            Dim ErrorReferenceNumber As Integer = ServiceAgents.Instance.SystemServicesAgent.SaveExceptionLog(New WIC.Common.ExceptionLog(ex))
             ' The reference number is shown only when the log call returns a positive id.
             If ErrorReferenceNumber > 0 Then
                 ErrorMessage &= ControlChars.NewLine & ControlChars.NewLine & ControlChars.NewLine & "Reference Number: " & ErrorReferenceNumber
@@ -89,7 +89,7 @@ Public Class WindowsFormUtilities
                 'This means a remote web server is down.
                 'We'll have to determine if the state uses the central server or not and then
                 'try to provide a solution if possible
-                If BusinessRules.TheStateUsesLocalMIMETOServers Then
+                If WIC.LocalCache.BusinessRules.TheStateUsesLocalMIMETOServers Then
                     MsgBox("Connection to the state central server has been lost." & _
                         ControlChars.NewLine & _
                         "Please contact your supervisor about switching to the local MIMETO server.", _
@@ -99,7 +99,7 @@ Public Class WindowsFormUtilities
                         MsgBoxStyle.Information, TitleText)
                 End If
             Else
-                RALRIVEL.Common.Utilities.HandleStartupException(WebEx, TitleText)
+                WIC.Common.Utilities.HandleStartupException(WebEx, TitleText)
             End If
 
         Catch ex As Exception
@@ -111,13 +111,13 @@ Public Class WindowsFormUtilities
     Public Shared Sub HandleSQLException(ByVal SqlEx As System.Data.SqlClient.SqlException, ByVal TitleText As String)
         Try
             ' Only a timeout while local MIMETO servers are in use gets the local-server message.
-            If SqlEx.Message.ToUpper.Contains("TIMEOUT") AndAlso BusinessRules.TheStateUsesLocalMIMETOServers Then
+            If SqlEx.Message.ToUpper.Contains("TIMEOUT") AndAlso WIC.LocalCache.BusinessRules.TheStateUsesLocalMIMETOServers Then
                 MsgBox("Connection to the local MIMETO server has been lost." & _
                     ControlChars.NewLine & _
                     "Please contact your supervisor about getting the local MIMETO server running.", _
                     MsgBoxStyle.Information, TitleText)
             Else
-                RALRIVEL.Common.Utilities.HandleStartupException(SqlEx, TitleText)
+                WIC.Common.Utilities.HandleStartupException(SqlEx, TitleText)
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -1,5 +1,5 @@
 Imports WIC.Windows.Common
-Namespace Global.RALRIVEL.Windows.Common
+Namespace Global.WIC.Windows.Common
 Public Class ZipControl
     Inherits MaskedTextBox
 
