@@ -491,6 +491,12 @@ Public Class Dictionary
         AcceptedBankExceptions = dcBankExceptionReason
         ExceptionAction = dcBankExceptionAction
         wic_participant_initial_contact_type_xlat_table = dcInitialContactType
+        IssuanceFrequency = dcIssuanceFrequency
+        FollowupFrequency = dcFollowupFrequency
+        FollowupMethod = dcFollowupMethod
+        MonthName = dcMONTH
+        ApptMonth = dcMONTH
+        Language = dcLanguage
     End Enum
 
     Private Shared m_ReferenceDictionary As DataView

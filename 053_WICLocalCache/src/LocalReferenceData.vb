@@ -288,6 +288,10 @@ Public Class LocalReferenceData
         lWicStatus = WicStatus
         xlat_wic_status_codes = WicStatus
         lrteCounty = County
+        clsAgency = Agency
+        clsServiceSite = ServiceSite
+        Counties = County
+        CountyCache = County
     End Enum
 
     Private mDataPath As String

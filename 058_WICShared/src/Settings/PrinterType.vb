@@ -15,5 +15,14 @@ Namespace Settings
         DefaultImpact = Check
         DefaultLaser = Document
         DefaultLetter = Report
+        LaserJet = Report
+        Laser = Report
+        WICReports = Report
+        ReportPrinter = Report
+        NarrowReport = Report
+        WICAddressLabels = Document
+        Local = Document
+        StandardPrinter = Document
+        ptClassEnrollmentReport = Document
     End Enum
 End Namespace

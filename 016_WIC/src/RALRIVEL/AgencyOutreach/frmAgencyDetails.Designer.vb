@@ -1,4 +1,4 @@
-Namespace RALRIVEL.AgencyOutreach
+Namespace WIC.AgencyOutreach
 	Partial Class frmAgencyDetails
 
 		'Form overrides dispose to clean up the component list.
@@ -36,8 +36,8 @@ Namespace RALRIVEL.AgencyOutreach
 		Friend WithEvents cboCounty As System.Windows.Forms.ComboBox
 
 		' Unbound controls
-		Friend WithEvents umeZip As RALRIVEL.Windows.Common.UltraMaskedEditControl
-		Friend WithEvents umeTelephone As RALRIVEL.Windows.Common.UltraMaskedEditControl
+		Friend WithEvents umeZip As WIC.Windows.Common.UltraMaskedEditControl
+		Friend WithEvents umeTelephone As WIC.Windows.Common.UltraMaskedEditControl
 		Friend WithEvents txtOrganizationName As System.Windows.Forms.TextBox
 
 		'This call is required by the Windows Form Designer.
@@ -59,8 +59,8 @@ Namespace RALRIVEL.AgencyOutreach
 			Me.txtState = New System.Windows.Forms.TextBox
 			Me.lblState = New System.Windows.Forms.Label
 			Me.cboCounty = New System.Windows.Forms.ComboBox
-			Me.umeZip = New RALRIVEL.Windows.Common.UltraMaskedEditControl
-			Me.umeTelephone = New RALRIVEL.Windows.Common.UltraMaskedEditControl
+			Me.umeZip = New WIC.Windows.Common.UltraMaskedEditControl
+			Me.umeTelephone = New WIC.Windows.Common.UltraMaskedEditControl
 			Me.SuspendLayout()
 			'
 			'lblOrgName

@@ -4,10 +4,10 @@ Option Explicit On
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.Windows
 Imports DRALENIA.BPDS.DataAccess
-Imports RALRIVEL.Common
-Imports RALRIVEL.Windows.Common
+Imports WIC.Common
+Imports WIC.Windows.Common
 
-Namespace RALRIVEL.AgencyOutreach
+Namespace WIC.AgencyOutreach
 	''' <summary>
 	''' Add/edit dialog for an outreach agency. The caller sets OutreachAgency (Nothing means add
 	''' mode), OutreachAgencies and StateCode before the form loads.
@@ -25,7 +25,7 @@ Namespace RALRIVEL.AgencyOutreach
 		Private mOutreachAgencies As Utilities.OutreachAgencies
 		Private mStateCode As String
 		Private mBrokenRules As New Rules
-		Private mUtil As RALRIVEL.Common.Utilities
+		Private mUtil As WIC.Common.Utilities
 #End Region
 
 #Region " Constants "
@@ -182,12 +182,12 @@ Namespace RALRIVEL.AgencyOutreach
 			Dim counties As Utilities.Counties
 
 			Try
-				Dim localReferenceData As New RALRIVEL.LocalCache.LocalReferenceData
+				Dim localReferenceData As New WIC.LocalCache.LocalReferenceData
 				Dim countyCollection As New Utilities.Counties
 				Dim filters As Filters
 
 				localReferenceData.GetData( _
-				RALRIVEL.LocalCache.LocalReferenceData.TableEnum.County, _
+				WIC.LocalCache.LocalReferenceData.TableEnum.County, _
 				Utilities.Mapping.CountyMapping.GetMappings, _
 				CType(countyCollection, DRALENIA.BPDS.BusinessObjectCollection), _
 				CType(Nothing, Filters), _
@@ -333,7 +333,7 @@ Namespace RALRIVEL.AgencyOutreach
 
 					mOutreachAgency = New Utilities.OutreachAgency
 					' New agencies take their AgencyId from the current staff member's location.
-					mOutreachAgency.AgencyId = RALRIVEL.[Shared].Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
+					mOutreachAgency.AgencyId = WIC.[Shared].Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
 					mOutreachAgency.OrganizationName = txtOrganizationName.Text.Trim
 					mOutreachAgency.ContactName = txtContactName.Text.Trim
 					mOutreachAgency.Address = txtAddress.Text.Trim

@@ -1,5 +1,5 @@
 Option Explicit On 
-Namespace RALRIVEL.AgencyOutreach
+Namespace WIC.AgencyOutreach
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmPrintAddressLabels
 	Inherits DRALENIA.BPDS.Windows.Forms.Form
@@ -17,8 +17,8 @@ Partial Class frmPrintAddressLabels
 	Friend WithEvents btnCancel As System.Windows.Forms.Button
 	Friend WithEvents btnOK As System.Windows.Forms.Button
 	Friend WithEvents lblZip As System.Windows.Forms.Label
-	Friend WithEvents umeZip As RALRIVEL.Windows.Common.UltraMaskedEditControl
-	Friend WithEvents CtlAddressLabels As RALRIVEL.Windows.Common.ctlAddressLabels
+	Friend WithEvents umeZip As WIC.Windows.Common.UltraMaskedEditControl
+	Friend WithEvents CtlAddressLabels As WIC.Windows.Common.ctlAddressLabels
 	Friend WithEvents cboCounty As System.Windows.Forms.ComboBox
 
 	'Required by the Windows Form Designer
@@ -34,8 +34,8 @@ Partial Class frmPrintAddressLabels
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnOK = New System.Windows.Forms.Button
         Me.lblZip = New System.Windows.Forms.Label
-        Me.CtlAddressLabels = New RALRIVEL.Windows.Common.ctlAddressLabels
-        Me.umeZip = New RALRIVEL.Windows.Common.UltraMaskedEditControl
+        Me.CtlAddressLabels = New WIC.Windows.Common.ctlAddressLabels
+        Me.umeZip = New WIC.Windows.Common.UltraMaskedEditControl
         Me.cboCounty = New System.Windows.Forms.ComboBox
         Me.SuspendLayout()
         '

@@ -2,12 +2,12 @@ Option Explicit On
 
 
 Imports System.ComponentModel
-Imports RALRIVEL.Reporting
-Imports RALRIVEL.Windows.Reporting
-Imports RALRIVEL.Utilities
-Imports RALRIVEL.Windows.Common
+Imports WIC.Reporting
+Imports WIC.Windows.Reporting
+Imports WIC.Utilities
+Imports WIC.Windows.Common
 
-Namespace RALRIVEL.AgencyOutreach
+Namespace WIC.AgencyOutreach
 Public Class frmPrintAddressLabels
 	Inherits DRALENIA.BPDS.Windows.Forms.Form
 
@@ -127,18 +127,18 @@ Public Class frmPrintAddressLabels
     Private Sub LoadCounties()
         Dim filters As New DRALENIA.BPDS.DataAccess.Filters
         Dim cachedCounties As New Counties
-        Dim local As New RALRIVEL.LocalCache.LocalReferenceData
-        Dim profile As RALRIVEL.Common.StateProfile = New RALRIVEL.Common.StateProfile
+        Dim local As New WIC.LocalCache.LocalReferenceData
+        Dim profile As WIC.Common.StateProfile = New WIC.Common.StateProfile
 
         Dim filterdCounties As New Counties
 
         Try
             'Get State Data
-            profile = RALRIVEL.ServiceAgents.Instance.ParticipantServicesAgent().GetStateProfile()
+            profile = WIC.ServiceAgents.Instance.ParticipantServicesAgent().GetStateProfile()
 
             'Obtain Counties from Cache.
             local.GetData(LocalCache.LocalReferenceData.TableEnum.Counties, _
-                Ralrivel.Utilities.Mapping.CountyMapping.GetMappings, _
+                WIC.Utilities.Mapping.CountyMapping.GetMappings, _
                 CType(cachedCounties, DRALENIA.BPDS.BusinessObjectCollection), _
                 Nothing, _
                 False)
@@ -236,7 +236,7 @@ Public Class frmPrintAddressLabels
         Dim engine As New ReportEngine
         Dim printSettings As New PrintSettings
 
-        Dim local As New RALRIVEL.LocalCache.LocalReferenceData
+        Dim local As New WIC.LocalCache.LocalReferenceData
         Dim outreachAgencies As New OutreachAgencies
         Dim filters As New DRALENIA.BPDS.DataAccess.Filters
         Dim sortedOutreachAgencies As Utilities.OutreachAgencies
@@ -245,7 +245,7 @@ Public Class frmPrintAddressLabels
             'Obtain OutreachAgencies from Cache.
             local.GetData( _
                 LocalCache.LocalReferenceData.TableEnum.OutreachAgency, _
-                RALRIVEL.Utilities.Mapping.OutreachAgencyMapping.GetMappings, _
+                WIC.Utilities.Mapping.OutreachAgencyMapping.GetMappings, _
                 CType(outreachAgencies, DRALENIA.BPDS.BusinessObjectCollection), _
                 Nothing, _
                 False)
@@ -263,7 +263,7 @@ Public Class frmPrintAddressLabels
                 filters.Add(New DRALENIA.BPDS.DataAccess.Filter( _
                     "AgencyId", _
                     DRALENIA.BPDS.DataAccess.OperatorType.EqualTo, _
-                    RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), _
+                    WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), _
                 DRALENIA.BPDS.DataAccess.ComparerType.And)
 
                 'Return the outreachAgencies. 
@@ -283,7 +283,7 @@ Public Class frmPrintAddressLabels
                 filters.Add(New DRALENIA.BPDS.DataAccess.Filter( _
                     "AgencyId", _
                     DRALENIA.BPDS.DataAccess.OperatorType.EqualTo, _
-                    RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), _
+                    WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), _
                 DRALENIA.BPDS.DataAccess.ComparerType.And)
 
                 'Return the outreachAgencies. 
@@ -303,7 +303,7 @@ Public Class frmPrintAddressLabels
                 filters.Add(New DRALENIA.BPDS.DataAccess.Filter( _
                     "AgencyId", _
                     DRALENIA.BPDS.DataAccess.OperatorType.EqualTo, _
-                    RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), _
+                    WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), _
                 DRALENIA.BPDS.DataAccess.ComparerType.And)
 
                 'Return the outreachAgencies. 
@@ -323,7 +323,7 @@ Public Class frmPrintAddressLabels
                 filters.Add(New DRALENIA.BPDS.DataAccess.Filter( _
                     "AgencyId", _
                     DRALENIA.BPDS.DataAccess.OperatorType.EqualTo, _
-                    RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), _
+                    WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), _
                 DRALENIA.BPDS.DataAccess.ComparerType.And)
 
                 'Look for a specific County.
@@ -346,7 +346,7 @@ Public Class frmPrintAddressLabels
                 sortedOutreachAgencies.Sort("OrganizationName", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
 
                 'Format the telephone before it is put on the report.
-                For Each outreachAgency As RALRIVEL.Utilities.OutreachAgency In sortedOutreachAgencies
+                For Each outreachAgency As WIC.Utilities.OutreachAgency In sortedOutreachAgencies
                     'Format the telephone.
                     If IsNumeric(outreachAgency.Telephone) Then
                         ' Ten digits format as, for example, 5551234567 → "(555) 123 - 4567".

@@ -307,5 +307,20 @@ Namespace WIC.Calendar
         Public Overrides Sub Verify()
 
         End Sub
+        ''' <summary>The appointment's start as an HHmm number ("9:30 AM" or "0930" give 930).</summary>
+        Public ReadOnly Property StartTime() As Integer
+            Get
+                If AppointmentTime.EndsWith("M") Then Return CInt(CDate(AppointmentTime).ToString("HHmm"))
+                Return Integer.Parse(AppointmentTime)
+            End Get
+        End Property
+
+        ''' <summary>The start plus the duration in minutes, as an HHmm number.</summary>
+        Public ReadOnly Property EndTime() As Integer
+            Get
+                Return CInt(Date.Today.AddHours(StartTime \ 100).AddMinutes(StartTime Mod 100 + Duration).ToString("HHmm"))
+            End Get
+        End Property
+
     End Class
 End Namespace

@@ -15,6 +15,8 @@ Namespace WIC.Calendar
         Enum AppointmentNoticeMergeType
             MissedAppointment = 1
             ScheduledAppointment = 2
+            QueuedNotice = ScheduledAppointment
+            Missed = MissedAppointment
         End Enum
 
         Private TemplateFileName As String = "MAN001.doc"

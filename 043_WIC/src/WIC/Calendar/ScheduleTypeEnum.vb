@@ -7,5 +7,9 @@ Namespace WIC.Calendar
 Public Enum ScheduleTypeEnum
     stAppointment = 0
     stGroupClass = 1
+    Appointment = stAppointment
+    AppointmentSchedule = stAppointment
+    GroupClass = stGroupClass
+    GroupAppointment = stGroupClass
 End Enum
 End Namespace

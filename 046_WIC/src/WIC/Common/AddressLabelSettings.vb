@@ -13,6 +13,9 @@ Public Class AddressLabelSettings
         Avery4013 = 1
         Avery5160 = 2
         Avery5163 = 3
+        ImageWriter = Avery4013
+        Label5160 = Avery5160
+        Label5163 = Avery5163
     End Enum
 
     'Returns the maximum label count per sheet for a label type 

@@ -73,6 +73,7 @@ Public Enum CallingModuleTypeEnum
     InstrumentManagement = cmtCAS
     ReportManagement = cmtSO
     ServerAdmin = cmtAA
+    ScheduleMaintenance = cmtClinic
 End Enum
 
 <Serializable()> _
@@ -316,6 +317,7 @@ StateFoodDistributionReport = DD_StateFoodDistributionReport
 StateOffice = SO_StaffActivity
 MidCertificationAssessmentReportClinic = Clinic_MidCertificationAssessment
 CROneToOneParticipation = SO_MidCertificationAssessment
+GroupClassRoster = Clinic_GroupClassRoster
 End Enum
 
 Public Enum SqlExceptionNumberEnum

@@ -66,6 +66,7 @@ Public Class HelpIntegration
         FAC = Any
         FINANCIAL_MGMT = Any
         memStandardMode = Any
+        Desktop = Clinic
     End Enum
 
 #End Region

@@ -22,6 +22,7 @@ Namespace WIC.Common
             None = Clinic
             LocalAgency = CAS
             ScreeningOffice = State
+            Normal = Clinic
         End Enum
 
         Public Enum LocalDBConnectionStatus

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlDaysSelection
     Inherits System.Windows.Forms.UserControl

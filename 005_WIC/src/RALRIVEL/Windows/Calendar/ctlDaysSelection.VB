@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 Public Class ctlDaysSelection
     Inherits System.Windows.Forms.UserControl
 

@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 Public Class ctlWeeksSelection
     Inherits System.Windows.Forms.UserControl
 

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmAppointmentsToSchedule
     Inherits DRALENIA.BPDS.Windows.Forms.Form

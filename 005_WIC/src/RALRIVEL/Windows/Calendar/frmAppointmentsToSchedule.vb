@@ -1,9 +1,9 @@
 Imports DRALENIA.BPDS.Windows.Forms
-Imports RALRIVEL.Participant
-Imports RALRIVEL.Calendar
-Imports RALRIVEL.Common
+Imports WIC.Participant
+Imports WIC.Calendar
+Imports WIC.Common
 
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 Public Class frmAppointmentsToSchedule
     Inherits DRALENIA.BPDS.Windows.Forms.Form
 
@@ -11,7 +11,7 @@ Public Class frmAppointmentsToSchedule
     ' Private Members
     Private mDestinationForm As DRALENIA.BPDS.Windows.Forms.Form
     Private mHouseHoldId As String
-    Private mStateRalrivelId As String
+    Private mStateWicId As String
     Private mMode As FormModeEnum
     Private mRescheduleAppointmentType As RescheduleTypeEnum
     Private mOriginalScheduleListItem As ClassScheduleListItem
@@ -55,12 +55,12 @@ Public Class frmAppointmentsToSchedule
             mHouseHoldId = Value
         End Set
     End Property
-    Public Property StateRalrivelId() As String
+    Public Property StateWicId() As String
         Get
-            Return mStateRalrivelId
+            Return mStateWicId
         End Get
         Set(ByVal Value As String)
-            mStateRalrivelId = Value
+            mStateWicId = Value
         End Set
     End Property
     Public Property Mode() As FormModeEnum
@@ -153,7 +153,7 @@ Public Class frmAppointmentsToSchedule
                     With frmAppointment
                         .OriginalAppointment = mOriginalAppointment
                         .HouseholdId = mHouseHoldId
-                        .StateRalrivelId = mStateRalrivelId
+                        .StateWicId = mStateWicId
                         .AppointmentInfo = mOriginalAppointmentInfo
                         .ShowDialog()
                     End With
@@ -166,7 +166,7 @@ Public Class frmAppointmentsToSchedule
                     frmAppointment1 = New frmAppointmentScheduling
                     With frmAppointment1
                         .HouseholdId = mHouseHoldId
-                        .StateRalrivelId = mStateRalrivelId
+                        .StateWicId = mStateWicId
                         .ShowDialog()
                     End With
                     If frmAppointment1.GivenMemberHadAppoinmentScheduled Then
@@ -185,7 +185,7 @@ Public Class frmAppointmentsToSchedule
                 frmAppointment2 = New frmAppointmentScheduling
                 With frmAppointment2
                     .HouseholdId = mHouseHoldId
-                    .StateRalrivelId = mStateRalrivelId
+                    .StateWicId = mStateWicId
 
                     'If the owner is not explicitly set, the form will 
                     'assume the owner is the clinic module main form, 
@@ -226,7 +226,7 @@ Public Class frmAppointmentsToSchedule
                         .Mode = FormModeEnum.fmReschedule
                         .HouseholdId = mHouseHoldId
                         .Participant = New Participant.Participant
-                        .Participant.StateRalrivelId = mStateRalrivelId
+                        .Participant.StateWicId = mStateWicId
                         .OriginalClassScheduleListItem = mOriginalScheduleListItem
                         ' The member cannot be switched while rescheduling, because the original
                         ' booking being replaced belongs to this member.
@@ -244,7 +244,7 @@ Public Class frmAppointmentsToSchedule
                     With frmClass1
                         .HouseholdId = mHouseHoldId
                         .Participant = New Participant.Participant
-                        .Participant.StateRalrivelId = mStateRalrivelId
+                        .Participant.StateWicId = mStateWicId
                         .cboMember.Enabled = False
                         .ShowDialog()
                     End With
@@ -267,7 +267,7 @@ Public Class frmAppointmentsToSchedule
                 With frmClass2
                     .HouseholdId = mHouseHoldId
                     .Participant = New Participant.Participant
-                    .Participant.StateRalrivelId = mStateRalrivelId
+                    .Participant.StateWicId = mStateWicId
                     .ShowDialog()
                 End With
             End If

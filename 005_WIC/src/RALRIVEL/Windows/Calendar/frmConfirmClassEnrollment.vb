@@ -1,13 +1,13 @@
-Imports RALRIVEL.Common
-Imports RALRIVEL.Shared
-Imports RALRIVEL.Shared.Settings
-Imports RALRIVEL.Shared.Security
-Imports RALRIVEL.ServiceAgents
-Imports RALRIVEL.Calendar
-Imports RALRIVEL.Windows.Common
+Imports WIC.Common
+Imports WIC.Shared
+Imports WIC.Shared.Settings
+Imports WIC.Shared.Security
+Imports WIC.ServiceAgents
+Imports WIC.Calendar
+Imports WIC.Windows.Common
 Imports DRALENIA.BPDS.DataAccess
 
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
     ''' <summary>
     ''' This dialog confirms a new class enrollment or moves an existing one. It then prints an
     ''' appointment notice now or flags it for later.
@@ -33,8 +33,8 @@ Namespace RALRIVEL.Windows.Calendar
         Private mMode As FormModeEnum
         Private mOrigClinicName As String
         Private mNewClinicName As String
-        Private mUtils As RALRIVEL.Common.Utilities
-        Private mStateRalrivelId As String
+        Private mUtils As WIC.Common.Utilities
+        Private mStateWicId As String
         Private mHouseholdId As String
         Private mOrigClassScheduleListItem As ClassScheduleListItem
         Private mNewClassScheduleListItem As ClassScheduleListItem
@@ -81,12 +81,12 @@ Namespace RALRIVEL.Windows.Calendar
             End Set
         End Property
 
-        Public Property StateRalrivelId() As String
+        Public Property StateWicId() As String
             Get
-                Return mStateRalrivelId
+                Return mStateWicId
             End Get
             Set(ByVal Value As String)
-                mStateRalrivelId = Value
+                mStateWicId = Value
             End Set
         End Property
 
@@ -170,9 +170,9 @@ Namespace RALRIVEL.Windows.Calendar
                         ' first. The item's ClassTime is overwritten, so later reads of
                         ' OrigClassScheduleListItem see the AM/PM form.
                         If mOrigClassScheduleListItem.ClassTime.IndexOf(":") = -1 Then
-                            ClassEndTime = CType(RALRIVEL.Common.Utilities.ConvertStringToTime(mOrigClassScheduleListItem.ClassTime), Date).AddMinutes(mOrigClassScheduleListItem.Duration)
+                            ClassEndTime = CType(WIC.Common.Utilities.ConvertStringToTime(mOrigClassScheduleListItem.ClassTime), Date).AddMinutes(mOrigClassScheduleListItem.Duration)
                             'This is to convert the 24-hour time to AM/PM time for consistency.
-                            mOrigClassScheduleListItem.ClassTime = RALRIVEL.Common.Utilities.ConvertStringToTime(mOrigClassScheduleListItem.ClassTime)
+                            mOrigClassScheduleListItem.ClassTime = WIC.Common.Utilities.ConvertStringToTime(mOrigClassScheduleListItem.ClassTime)
 
                         Else
                             ClassEndTime = CType(mOrigClassScheduleListItem.ClassTime, Date).AddMinutes(mOrigClassScheduleListItem.Duration)
@@ -299,7 +299,7 @@ Namespace RALRIVEL.Windows.Calendar
                     .AgencyId = mNewClassScheduleListItem.AgencyId
                     .AppointmentResourceId = mNewClassScheduleListItem.AppointmentResourceId
                     .ClassDate = mNewClassScheduleListItem.ClassDate
-                    .ClassTime = RALRIVEL.Common.Utilities.ConvertTimeToString(mNewClassScheduleListItem.ClassTime)
+                    .ClassTime = WIC.Common.Utilities.ConvertTimeToString(mNewClassScheduleListItem.ClassTime)
                     .ClassTypeId = mNewClassScheduleListItem.ClassTypeId
                     .ClinicId = mNewClassScheduleListItem.ClinicId
                     .Duration = mNewClassScheduleListItem.Duration
@@ -314,10 +314,10 @@ Namespace RALRIVEL.Windows.Calendar
                 If pnlFromDetails.Visible Then
                     ' Rescheduling moves the existing enrollment. Its id is copied to the new item
                     ' so the new item refers to the same enrollment.
-                    ServiceAgents.Instance.CalendarServicesAgent.RescheduleGroupClass(mOrigClassScheduleListItem.ClassScheduleId, mNewClassScheduleListItem.ClassScheduleId, mStateRalrivelId, OrigClassScheduleListItem.EnrollmentId, mHouseholdId, SendAppointmentNotice)
+                    ServiceAgents.Instance.CalendarServicesAgent.RescheduleGroupClass(mOrigClassScheduleListItem.ClassScheduleId, mNewClassScheduleListItem.ClassScheduleId, mStateWicId, OrigClassScheduleListItem.EnrollmentId, mHouseholdId, SendAppointmentNotice)
                     mNewClassScheduleListItem.EnrollmentId = OrigClassScheduleListItem.EnrollmentId
                 Else
-                    ServiceAgents.Instance.CalendarServicesAgent.SaveClassEnrollment(ClassSchedule.ClassScheduleId, mStateRalrivelId, mHouseholdId, SendAppointmentNotice, ClassSchedule.ClassTypeId)
+                    ServiceAgents.Instance.CalendarServicesAgent.SaveClassEnrollment(ClassSchedule.ClassScheduleId, mStateWicId, mHouseholdId, SendAppointmentNotice, ClassSchedule.ClassTypeId)
                 End If
 
                 If chkGenApptNotice.Checked Then
@@ -330,8 +330,8 @@ Namespace RALRIVEL.Windows.Calendar
                         ' The saved enrollment is read back by participant and by ClassTime in the
                         ' same string form used when saving. The first match replaces the
                         ' in-memory item. If none is found, the item is kept as it was.
-                        oFilters.Add(New Filter("StateRalrivelId", OperatorType.EqualTo, mStateRalrivelId), ComparerType.AndAlso)
-                        oFilters.Add(New Filter("ClassTime", OperatorType.EqualTo, RALRIVEL.Common.Utilities.ConvertTimeToString(mNewClassScheduleListItem.ClassTime)), ComparerType.AndAlso)
+                        oFilters.Add(New Filter("StateWicId", OperatorType.EqualTo, mStateWicId), ComparerType.AndAlso)
+                        oFilters.Add(New Filter("ClassTime", OperatorType.EqualTo, WIC.Common.Utilities.ConvertTimeToString(mNewClassScheduleListItem.ClassTime)), ComparerType.AndAlso)
                         ClassSchedules = ServiceAgents.Instance.CalendarServicesAgent.GetClassSchedules(mNewClassScheduleListItem.AgencyId, mNewClassScheduleListItem.ClinicId, mHouseholdId, mNewClassScheduleListItem.ClassDate)
                         ClassSchedules = ClassSchedules.Search(oFilters)
                         oFilters = Nothing
@@ -348,7 +348,7 @@ Namespace RALRIVEL.Windows.Calendar
                             .AppointmentDate = mNewClassScheduleListItem.ClassDate
                             .AppointmentTime = mNewClassScheduleListItem.ClassTime
                             .TypeDescription = mNewClassScheduleListItem.ClassTopic
-                            .StateRalrivelId = mStateRalrivelId
+                            .StateWicId = mStateWicId
                             .LanguagePreferred = mNewClassScheduleListItem.LanguagePreferred
                             .GroupTopic = mNewClassScheduleListItem.ClassTopic
                         End With

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmGenerateClassAttendance
     Inherits DRALENIA.BPDS.Windows.Forms.Form
@@ -25,7 +25,7 @@ Partial Class frmGenerateClassAttendance
         Dim DateButton1 As Infragistics.Win.UltraWinSchedule.CalendarCombo.DateButton
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmGenerateClassAttendance))
         DateButton1 = New Infragistics.Win.UltraWinSchedule.CalendarCombo.DateButton()
-        Me.grpAppDateRange = New RALRIVEL.Windows.Common.GroupBox(Me.components)
+        Me.grpAppDateRange = New WIC.Windows.Common.GroupBox(Me.components)
         Me.uccTo = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo()
         Me.uccFrom = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo()
         Me.lblTo = New System.Windows.Forms.Label()
@@ -33,7 +33,7 @@ Partial Class frmGenerateClassAttendance
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider()
-        Me.ctlReportDestination = New RALRIVEL.Windows.Common.ctlReportDestination()
+        Me.ctlReportDestination = New WIC.Windows.Common.ctlReportDestination()
         Me.grpAppDateRange.SuspendLayout()
         CType(Me.uccTo, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.uccFrom, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -121,7 +121,7 @@ Partial Class frmGenerateClassAttendance
         Me.ctlReportDestination.DockPadding.All = 8
         Me.ctlReportDestination.Location = New System.Drawing.Point(10, 75)
         Me.ctlReportDestination.Name = "ctlReportDestination"
-        Me.ctlReportDestination.OutputDestination = RALRIVEL.Reporting.OutputDestination.Viewer
+        Me.ctlReportDestination.OutputDestination = WIC.Reporting.OutputDestination.Viewer
         Me.ctlReportDestination.Size = New System.Drawing.Size(388, 72)
         Me.ctlReportDestination.TabIndex = 2
         '
@@ -154,7 +154,7 @@ Partial Class frmGenerateClassAttendance
 
     End Sub
 
-    Friend WithEvents grpAppDateRange As RALRIVEL.Windows.Common.GroupBox
+    Friend WithEvents grpAppDateRange As WIC.Windows.Common.GroupBox
     Friend WithEvents uccTo As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
     Friend WithEvents uccFrom As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
     Friend WithEvents lblTo As System.Windows.Forms.Label
@@ -162,7 +162,7 @@ Partial Class frmGenerateClassAttendance
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
-    Friend WithEvents ctlReportDestination As RALRIVEL.Windows.Common.ctlReportDestination
+    Friend WithEvents ctlReportDestination As WIC.Windows.Common.ctlReportDestination
 
 End Class
 End Namespace

@@ -1,15 +1,15 @@
-Imports RALRIVEL.Common
-Imports RALRIVEL.Participant
-Imports RALRIVEL.Shared.Settings
-Imports RALRIVEL.Shared.Security
-Imports RALRIVEL.Calendar
-Imports RALRIVEL.ServiceAgents
-Imports RALRIVEL.Reporting
-Imports RALRIVEL.Windows.Reporting
+Imports WIC.Common
+Imports WIC.Participant
+Imports WIC.Shared.Settings
+Imports WIC.Shared.Security
+Imports WIC.Calendar
+Imports WIC.ServiceAgents
+Imports WIC.Reporting
+Imports WIC.Windows.Reporting
 Imports System.Text
-Imports RALRIVEL.Windows.Common
+Imports WIC.Windows.Common
 
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 ''' <summary>
 ''' Dialog that checks a date range, fetches class attendance for the current agency and produces
 ''' the report.
@@ -20,7 +20,7 @@ Public Class frmGenerateClassAttendance
 #Region " Fields "
     Private Const EnterKey As String = "13"
 
-    Private mResource As RALRIVEL.Common.ResourceManager
+    Private mResource As WIC.Common.ResourceManager
     Private mBrokenRules As New DRALENIA.BPDS.Rules
 #End Region
 
@@ -34,9 +34,9 @@ Public Class frmGenerateClassAttendance
         Dim reportParameter As New ReportParameter()
         Dim reportEngine As New ReportEngine
         Dim userName As New StringBuilder
-        Dim authenticationManager As New RALRIVEL.Shared.Security.AuthenticationManager
-        Dim reportManager As New RALRIVEL.Windows.Reporting.ReportManager
-        Dim userProfile As RALRIVEL.Security.UserProfile
+        Dim authenticationManager As New WIC.Shared.Security.AuthenticationManager
+        Dim reportManager As New WIC.Windows.Reporting.ReportManager
+        Dim userProfile As WIC.Security.UserProfile
         Try
             userProfile = ServiceAgents.Instance.SystemServicesAgent.GetUserProfile(authenticationManager.CurrentUser.UserId)
 
@@ -49,40 +49,40 @@ Public Class frmGenerateClassAttendance
             'position of this array is critical because it contains th first 
             'parameter of the report and so on.   
             reportParameters = CType(Array.CreateInstance(reportParameter.GetType, 6), ReportParameter())
-            reportParameters(0) = New RALRIVEL.Reporting.ReportParameter
+            reportParameters(0) = New WIC.Reporting.ReportParameter
             reportParameters(0).Name = "parReportName"
             reportParameters(0).Value = "Class Attendance Report"
 
-            reportParameters(1) = New RALRIVEL.Reporting.ReportParameter
+            reportParameters(1) = New WIC.Reporting.ReportParameter
             reportParameters(1).Name = "parStaffMember"
             reportParameters(1).Value = userName.ToString
 
-            reportParameters(2) = New RALRIVEL.Reporting.ReportParameter
+            reportParameters(2) = New WIC.Reporting.ReportParameter
             reportParameters(2).Name = "parFrom"
             ' The dates are passed as text, converted by CStr with the current culture, not as
             ' Date values.
             reportParameters(2).Value = CStr(uccFrom.Value)
 
-            reportParameters(3) = New RALRIVEL.Reporting.ReportParameter
+            reportParameters(3) = New WIC.Reporting.ReportParameter
             reportParameters(3).Name = "parTo"
             reportParameters(3).Value = CStr(uccTo.Value)
 
-            reportParameters(4) = New RALRIVEL.Reporting.ReportParameter
+            reportParameters(4) = New WIC.Reporting.ReportParameter
             reportParameters(4).Name = "parSysName"
             reportParameters(4).Value = System.Environment.MachineName
 
-            reportParameters(5) = New RALRIVEL.Reporting.ReportParameter
+            reportParameters(5) = New WIC.Reporting.ReportParameter
             reportParameters(5).Name = "parDoh"
-            reportParameters(5).Value = RALRIVEL.LocalCache.BusinessRules.GetReportHeading
+            reportParameters(5).Value = WIC.LocalCache.BusinessRules.GetReportHeading
 
             ' If the destination is none of these three, nothing is produced and no message is
             ' shown.
             If (ctlReportDestination.OutputDestination = OutputDestination.Printer) Then
-                RALRIVEL.Windows.Reporting.ReportManager.SendReportToPrinter(New ClassAttendanceReportDefinition(classAttendanceListItems, reportParameters), PrinterType.NarrowReport, 1, PaperOrientation.Portrait, DuplexSetting.Simplex)
+                WIC.Windows.Reporting.ReportManager.SendReportToPrinter(New ClassAttendanceReportDefinition(classAttendanceListItems, reportParameters), PrinterType.NarrowReport, 1, PaperOrientation.Portrait, DuplexSetting.Simplex)
             ElseIf (ctlReportDestination.OutputDestination = OutputDestination.File) Then
-                RALRIVEL.Windows.Reporting.ReportManager.SendReportToFile(New ClassAttendanceReportDefinition(classAttendanceListItems, reportParameters), OutputFileFormat.Excel, Nothing)
+                WIC.Windows.Reporting.ReportManager.SendReportToFile(New ClassAttendanceReportDefinition(classAttendanceListItems, reportParameters), OutputFileFormat.Excel, Nothing)
             ElseIf (ctlReportDestination.OutputDestination = OutputDestination.Viewer) Then
-                RALRIVEL.Windows.Reporting.ReportManager.SendReportToViewer(New ClassAttendanceReportDefinition(classAttendanceListItems, reportParameters), PrinterType.NarrowReport, 1, PaperOrientation.Portrait, False)
+                WIC.Windows.Reporting.ReportManager.SendReportToViewer(New ClassAttendanceReportDefinition(classAttendanceListItems, reportParameters), PrinterType.NarrowReport, 1, PaperOrientation.Portrait, False)
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
@@ -99,7 +99,7 @@ Public Class frmGenerateClassAttendance
     ''' callers must treat a normal return as meaning the range is usable.
     ''' </summary>
     Private Sub Verify()
-        Dim resourceManager As New RALRIVEL.Common.ResourceManager
+        Dim resourceManager As New WIC.Common.ResourceManager
         Try
             mBrokenRules.Clear()
             ClearHalo()
@@ -148,20 +148,20 @@ Public Class frmGenerateClassAttendance
         Me.Cursor = Cursors.WaitCursor
 
         Dim classAttendanceListItems As ClassAttendanceListItems
-        Dim utilities As RALRIVEL.Common.Utilities
+        Dim utilities As WIC.Common.Utilities
         Try
             ' Verify throws on any broken rule, so no records are fetched for an invalid range.
             Verify()
 
             ' Records are limited to the agency of the logged-in staff member's location.
-            Dim agencyId As String = RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
+            Dim agencyId As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
 
             classAttendanceListItems = ServiceAgents.Instance.CalendarServicesAgent.GetClassAttendance(agencyId, CDate(uccFrom.Value), CDate(uccTo.Value))
 
             For Each II As ClassAttendanceListItem In classAttendanceListItems
                 ' Each ClassTime is converted in place, so the report receives the converted text
                 ' and not the value returned by the service.
-                II.ClassTime = RALRIVEL.Common.Utilities.ConvertStringToTime(II.ClassTime)
+                II.ClassTime = WIC.Common.Utilities.ConvertStringToTime(II.ClassTime)
             Next
 
             GenerateReport(classAttendanceListItems)
@@ -181,7 +181,7 @@ Public Class frmGenerateClassAttendance
 
         Try
             HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & "..\help\Clinic.chm"
-            mResource = New RALRIVEL.Common.ResourceManager
+            mResource = New WIC.Common.ResourceManager
             Me.Icon = mResource.GetIcon(4042)
         Catch ex As Exception
             HandleException(ex, Me.Text)

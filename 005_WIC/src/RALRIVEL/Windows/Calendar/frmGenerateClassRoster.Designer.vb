@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmGenerateClassRoster
     Inherits DRALENIA.BPDS.Windows.Forms.Form
@@ -26,13 +26,13 @@ Partial Class frmGenerateClassRoster
 
     Friend WithEvents cboYear As System.Windows.Forms.ComboBox
     Friend WithEvents grpGroupClasses As System.Windows.Forms.GroupBox
-    Friend WithEvents dgGroupClasses As RALRIVEL.Windows.Common.DataGrid
-    Friend WithEvents umvMultiCalendar As RALRIVEL.Windows.Common.MultipleMonthCalendarControl
+    Friend WithEvents dgGroupClasses As WIC.Windows.Common.DataGrid
+    Friend WithEvents umvMultiCalendar As WIC.Windows.Common.MultipleMonthCalendarControl
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
     Friend WithEvents uclUltraCalendarLook As Infragistics.Win.UltraWinSchedule.UltraCalendarLook
     Friend WithEvents chkSelectAll As System.Windows.Forms.CheckBox
-    Friend WithEvents tlpGridLayout As RALRIVEL.Windows.Common.TableLayoutPanelControl
-    Friend WithEvents lblGridTitle As RALRIVEL.Windows.Common.CenteredLabelControl
+    Friend WithEvents tlpGridLayout As WIC.Windows.Common.TableLayoutPanelControl
+    Friend WithEvents lblGridTitle As WIC.Windows.Common.CenteredLabelControl
     Friend WithEvents uciUltraCalendarInfo As Infragistics.Win.UltraWinSchedule.UltraCalendarInfo
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -45,7 +45,7 @@ Partial Class frmGenerateClassRoster
         Dim Appearance3 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
         Dim Appearance4 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
         Me.pnlCalendar = New System.Windows.Forms.Panel
-        Me.umvMultiCalendar = New RALRIVEL.Windows.Common.MultipleMonthCalendarControl
+        Me.umvMultiCalendar = New WIC.Windows.Common.MultipleMonthCalendarControl
         Me.uciUltraCalendarInfo = New Infragistics.Win.UltraWinSchedule.UltraCalendarInfo(Me.components)
         Me.uclUltraCalendarLook = New Infragistics.Win.UltraWinSchedule.UltraCalendarLook(Me.components)
         Me.cboClinic = New System.Windows.Forms.ComboBox
@@ -54,9 +54,9 @@ Partial Class frmGenerateClassRoster
         Me.lblDate = New System.Windows.Forms.Label
         Me.cboYear = New System.Windows.Forms.ComboBox
         Me.grpGroupClasses = New System.Windows.Forms.GroupBox
-        Me.tlpGridLayout = New RALRIVEL.Windows.Common.TableLayoutPanelControl
-        Me.dgGroupClasses = New RALRIVEL.Windows.Common.DataGrid
-        Me.lblGridTitle = New RALRIVEL.Windows.Common.CenteredLabelControl
+        Me.tlpGridLayout = New WIC.Windows.Common.TableLayoutPanelControl
+        Me.dgGroupClasses = New WIC.Windows.Common.DataGrid
+        Me.lblGridTitle = New WIC.Windows.Common.CenteredLabelControl
         Me.btnOk = New System.Windows.Forms.Button
         Me.btnClose = New System.Windows.Forms.Button
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
@@ -211,7 +211,7 @@ Partial Class frmGenerateClassRoster
         Me.dgGroupClasses.DataMember = ""
         Me.dgGroupClasses.HeaderForeColor = System.Drawing.Color.Black
         Me.dgGroupClasses.Location = New System.Drawing.Point(3, 35)
-        Me.dgGroupClasses.Mode = RALRIVEL.Windows.Common.SelectionMode.FullRow
+        Me.dgGroupClasses.Mode = WIC.Windows.Common.SelectionMode.FullRow
         Me.dgGroupClasses.Name = "dgGroupClasses"
         Me.dgGroupClasses.RowHeadersVisible = False
         Me.dgGroupClasses.Size = New System.Drawing.Size(534, 175)

@@ -1,20 +1,20 @@
 Option Explicit On
 
-Imports RALRIVEL.Common
-Imports RALRIVEL.Utilities
-Imports RALRIVEL.Calendar
+Imports WIC.Common
+Imports WIC.Utilities
+Imports WIC.Calendar
 Imports DRALENIA.BPDS.DataAccess
-Imports RALRIVEL.Security
-Imports RALRIVEL.LocalCache
+Imports WIC.Security
+Imports WIC.LocalCache
 Imports DRALENIA.BPDS
-Imports RALRIVEL.ServiceAgents
-Imports RALRIVEL.Shared.Security
-Imports RALRIVEL.Shared.Settings
-Imports RALRIVEL.Reporting
-Imports RALRIVEL.Windows.Reporting
+Imports WIC.ServiceAgents
+Imports WIC.Shared.Security
+Imports WIC.Shared.Settings
+Imports WIC.Reporting
+Imports WIC.Windows.Reporting
 Imports System.Text
 
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 ''' <summary>
 ''' Dialog to pick a clinic and day, list that day's group classes, and print a roster for one class
 ''' or the whole day.
@@ -158,17 +158,17 @@ Public Class frmGenerateClassRoster
             ' Must match the bound list's type name for the grid to apply these columns.
             lTableStyle.MappingName = TableMappingName
 
-            RALRIVEL.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, TimeColumnName, TimeColumnHeading, TimeColumnWidth, String.Empty, HorizontalAlignment.Left, False)
+            WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, TimeColumnName, TimeColumnHeading, TimeColumnWidth, String.Empty, HorizontalAlignment.Left, False)
 
-            RALRIVEL.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, SeatsColumnName, SeatsColumnHeading, SeatsColumnWidth, String.Empty, HorizontalAlignment.Right, False)
+            WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, SeatsColumnName, SeatsColumnHeading, SeatsColumnWidth, String.Empty, HorizontalAlignment.Right, False)
 
-            RALRIVEL.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, EnrolledColumnName, EnrolledColumnHeading, EnrolledColumnWidth, String.Empty, HorizontalAlignment.Right, False)
+            WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, EnrolledColumnName, EnrolledColumnHeading, EnrolledColumnWidth, String.Empty, HorizontalAlignment.Right, False)
 
-            RALRIVEL.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, TopicColumnName, TopicColumnHeading, TopicColumnWidth, String.Empty, HorizontalAlignment.Left, False)
+            WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, TopicColumnName, TopicColumnHeading, TopicColumnWidth, String.Empty, HorizontalAlignment.Left, False)
 
-            RALRIVEL.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, ResourceColumnName, ResourceColumnHeading, ResourceColumnWidth, String.Empty, HorizontalAlignment.Left, False)
+            WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, ResourceColumnName, ResourceColumnHeading, ResourceColumnWidth, String.Empty, HorizontalAlignment.Left, False)
 
-            RALRIVEL.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, LanguageColumnName, LanguageColumnHeading, LanguageColumnWidth, String.Empty, HorizontalAlignment.Left, False)
+            WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(lTableStyle, LanguageColumnName, LanguageColumnHeading, LanguageColumnWidth, String.Empty, HorizontalAlignment.Left, False)
 
             ' Adding a second style with the same mapping name is rejected, so this runs once per
             ' form.
@@ -225,8 +225,8 @@ Public Class frmGenerateClassRoster
                     time = lGroupClassRosterListItem.ClassTime
                     ' ClassTime is read as four characters, hours then minutes. For example,
                     ' "0930" with Duration 90 ends at 11:00 and shows as "09:30 - 11:00".
-                    classTime = CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(time)).AddMinutes(lGroupClassRosterListItem.Duration)
-                    classEndTime = RALRIVEL.Common.Utilities.ConvertTimeToString(classTime)
+                    classTime = CDate(WIC.Common.Utilities.ConvertStringToTime(time)).AddMinutes(lGroupClassRosterListItem.Duration)
+                    classEndTime = WIC.Common.Utilities.ConvertTimeToString(classTime)
                     lGroupClassRosterListItem.Time = time.Substring(0, 2) & ":" & time.Substring(2, 2) & " - " & classEndTime.Substring(0, 2) & ":" & classEndTime.Substring(2, 2)
                 Next
 
@@ -252,7 +252,7 @@ Public Class frmGenerateClassRoster
                 RemoveHandler cboMonth.SelectedIndexChanged, AddressOf cboMonth_SelectedIndexChanged
                 RemoveHandler cboYear.SelectedIndexChanged, AddressOf cboYear_SelectedIndexChanged
 
-                RALRIVEL.Common.Utilities.SetComboBoxValue(cboMonth, CStr(umvMultiCalendar.FirstMonth.MonthNumber))
+                WIC.Common.Utilities.SetComboBoxValue(cboMonth, CStr(umvMultiCalendar.FirstMonth.MonthNumber))
 
                 For year = 0 To cboYear.Items.Count - 1
                     ' Year items are Integers. A first month outside the two loaded years leaves
@@ -447,7 +447,7 @@ Public Class frmGenerateClassRoster
 
         Dim classScheduleIds As String = String.Empty
         Dim count As Int32
-        Dim classItem As RALRIVEL.Calendar.GroupClassRosterListItem
+        Dim classItem As WIC.Calendar.GroupClassRosterListItem
 
         If Me.chkSelectAll.Checked Then
             If Not mGroupClassRosterListItems Is Nothing Then
@@ -665,7 +665,7 @@ Public Class frmGenerateClassRoster
                 If hitTestInfo.Type = System.Windows.Forms.DataGrid.HitTestType.ColumnHeader Then
                     ' Sorts by the clicked column's mapping name. The current sort column and
                     ' direction are passed so they carry across clicks.
-                    RALRIVEL.Windows.Common.GuiUtils.SortDataGrid(dgGroupClasses, dgGroupClasses.TableStyles(dgGroupClasses.TableStyles(0).MappingName).GridColumnStyles(hitTestInfo.Column).MappingName, mSortColumn, mSortDirection)
+                    WIC.Windows.Common.GuiUtils.SortDataGrid(dgGroupClasses, dgGroupClasses.TableStyles(dgGroupClasses.TableStyles(0).MappingName).GridColumnStyles(hitTestInfo.Column).MappingName, mSortColumn, mSortDirection)
                 End If
 
             Catch ex As Exception

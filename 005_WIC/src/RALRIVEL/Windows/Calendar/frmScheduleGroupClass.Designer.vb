@@ -1,6 +1,6 @@
 Imports Infragistics.Win.UltraWinSchedule
 Imports Infragistics.Win
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmScheduleGroupClass
     Inherits DRALENIA.BPDS.Windows.Forms.Form
@@ -34,11 +34,11 @@ Partial Class frmScheduleGroupClass
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnRefresh As System.Windows.Forms.Button
-    Friend WithEvents dgAppointments As RALRIVEL.Windows.Common.DataGrid
+    Friend WithEvents dgAppointments As WIC.Windows.Common.DataGrid
     Friend WithEvents btnPrevSchClass As System.Windows.Forms.Button
-    Friend WithEvents grpMemberInfo As RALRIVEL.Windows.Common.GroupBox
-    Friend WithEvents grpOrigEnrollmentInfo As RALRIVEL.Windows.Common.GroupBox
-    Friend WithEvents grpScheduledClass As RALRIVEL.Windows.Common.GroupBox
+    Friend WithEvents grpMemberInfo As WIC.Windows.Common.GroupBox
+    Friend WithEvents grpOrigEnrollmentInfo As WIC.Windows.Common.GroupBox
+    Friend WithEvents grpScheduledClass As WIC.Windows.Common.GroupBox
     Friend WithEvents lblOrigLanguageVal As System.Windows.Forms.Label
     Friend WithEvents lblOrigLanguageText As System.Windows.Forms.Label
     Friend WithEvents lblOrigResourceVal As System.Windows.Forms.Label
@@ -91,7 +91,7 @@ Partial Class frmScheduleGroupClass
         Me.cboYear = New System.Windows.Forms.ComboBox
         Me.cboClinic = New System.Windows.Forms.ComboBox
         Me.lblClinic = New System.Windows.Forms.Label
-        Me.grpMemberInfo = New RALRIVEL.Windows.Common.GroupBox(Me.components)
+        Me.grpMemberInfo = New WIC.Windows.Common.GroupBox(Me.components)
         Me.lblEducationFrequencyValue = New System.Windows.Forms.Label
         Me.lblEducationMethodValue = New System.Windows.Forms.Label
         Me.lblIssuanceFrequencyValue = New System.Windows.Forms.Label
@@ -103,9 +103,9 @@ Partial Class frmScheduleGroupClass
         Me.btnClose = New System.Windows.Forms.Button
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnRefresh = New System.Windows.Forms.Button
-        Me.dgAppointments = New RALRIVEL.Windows.Common.DataGrid
+        Me.dgAppointments = New WIC.Windows.Common.DataGrid
         Me.btnPrevSchClass = New System.Windows.Forms.Button
-        Me.grpOrigEnrollmentInfo = New RALRIVEL.Windows.Common.GroupBox(Me.components)
+        Me.grpOrigEnrollmentInfo = New WIC.Windows.Common.GroupBox(Me.components)
         Me.lblOrigTopicVal = New System.Windows.Forms.Label
         Me.lblOrigLanguageVal = New System.Windows.Forms.Label
         Me.lblOrigTopicText = New System.Windows.Forms.Label
@@ -118,7 +118,7 @@ Partial Class frmScheduleGroupClass
         Me.lblOrigTimeText = New System.Windows.Forms.Label
         Me.lblOrigDateText = New System.Windows.Forms.Label
         Me.lblOrigClinicText = New System.Windows.Forms.Label
-        Me.grpScheduledClass = New RALRIVEL.Windows.Common.GroupBox(Me.components)
+        Me.grpScheduledClass = New WIC.Windows.Common.GroupBox(Me.components)
         Me.uciUltraCalendarInfo = New Infragistics.Win.UltraWinSchedule.UltraCalendarInfo(Me.components)
         Me.uclUltraCalendarLook = New Infragistics.Win.UltraWinSchedule.UltraCalendarLook(Me.components)
         Me.umvGroupClass = New Infragistics.Win.UltraWinSchedule.UltraMonthViewMulti
@@ -356,7 +356,7 @@ Partial Class frmScheduleGroupClass
         Me.dgAppointments.DataMember = ""
         Me.dgAppointments.HeaderForeColor = System.Drawing.SystemColors.ControlText
         Me.dgAppointments.Location = New System.Drawing.Point(8, 16)
-        Me.dgAppointments.Mode = RALRIVEL.Windows.Common.SelectionMode.Cell
+        Me.dgAppointments.Mode = WIC.Windows.Common.SelectionMode.Cell
         Me.dgAppointments.Name = "dgAppointments"
         Me.dgAppointments.Size = New System.Drawing.Size(760, 284)
         Me.dgAppointments.TabIndex = 13

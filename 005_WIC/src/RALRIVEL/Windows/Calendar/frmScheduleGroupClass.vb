@@ -1,13 +1,13 @@
-Imports Ralrivel.Calendar
+Imports WIC.Calendar
 Imports DRALENIA.BPDS.Windows
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
-Imports RALRIVEL.Common
+Imports WIC.Common
 
-Imports RALRIVEL.Windows.Common.GuiUtils
+Imports WIC.Windows.Common.GuiUtils
 Imports Infragistics.Win.UltraWinSchedule
 
-Namespace RALRIVEL.Windows.Calendar
+Namespace WIC.Windows.Calendar
 ''' <summary>
 ''' Schedules a household member into a group education class, or reschedules an existing enrollment
 ''' when Mode is Reschedule. Initialize, called from Load, fills the combos, calendar and grid.
@@ -16,26 +16,26 @@ Public Class frmScheduleGroupClass
     Inherits DRALENIA.BPDS.Windows.Forms.Form
     Private mMode As String
     Private mHouseholdId As String
-    Private mOriginalClassScheduleListItem As RALRIVEL.Calendar.ClassScheduleListItem
+    Private mOriginalClassScheduleListItem As WIC.Calendar.ClassScheduleListItem
     Private mOriginalClinic As String
     Private mRowIndex As Integer
-    Private mParticipant As RALRIVEL.Participant.Participant
+    Private mParticipant As WIC.Participant.Participant
     ''' <summary>
     ''' Taken from the signed-in staff member when the form is created. A clinic change or a
     ''' previously scheduled class later replaces the clinic id.
     ''' </summary>
-    Private mCurrentClinicId As String = RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Location.ClinicId
-    Private mCurrentAgencyId As String = RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
-    Private mCurrentStaff As String = RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Identity.Name
-    Private mMemberListItems As New RALRIVEL.Participant.MemberListItems
-    Private mBusinessDays As New RALRIVEL.Calendar.BusinessDays
-    Private mBusinessHours As New RALRIVEL.Calendar.BusinessHours
-    Private mHolidays As New RALRIVEL.Calendar.Holidays
-    Private mClassScheduleListItems As New RALRIVEL.Calendar.ClassScheduleListItems
-    Private mClassScheduleListItem As RALRIVEL.Calendar.ClassScheduleListItem
+    Private mCurrentClinicId As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.ClinicId
+    Private mCurrentAgencyId As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
+    Private mCurrentStaff As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Identity.Name
+    Private mMemberListItems As New WIC.Participant.MemberListItems
+    Private mBusinessDays As New WIC.Calendar.BusinessDays
+    Private mBusinessHours As New WIC.Calendar.BusinessHours
+    Private mHolidays As New WIC.Calendar.Holidays
+    Private mClassScheduleListItems As New WIC.Calendar.ClassScheduleListItems
+    Private mClassScheduleListItem As WIC.Calendar.ClassScheduleListItem
     Private mDateValue As DateTime
-    Private mUtils As RALRIVEL.Common.Utilities
-    Private mAppointmentInfo As RALRIVEL.Calendar.AppointmentInfo
+    Private mUtils As WIC.Common.Utilities
+    Private mAppointmentInfo As WIC.Calendar.AppointmentInfo
     ''' <summary>
     ''' Keys are the first column of the fully booked dataset, and the value is always "Y". Only the
     ''' presence of a key is read.
@@ -117,11 +117,11 @@ Public Class frmScheduleGroupClass
         End Set
     End Property
 
-    Public Property OriginalClassScheduleListItem() As RALRIVEL.Calendar.ClassScheduleListItem
+    Public Property OriginalClassScheduleListItem() As WIC.Calendar.ClassScheduleListItem
         Get
             Return mOriginalClassScheduleListItem
         End Get
-        Set(ByVal Value As RALRIVEL.Calendar.ClassScheduleListItem)
+        Set(ByVal Value As WIC.Calendar.ClassScheduleListItem)
             mOriginalClassScheduleListItem = Value
 
         End Set
@@ -136,11 +136,11 @@ Public Class frmScheduleGroupClass
         End Set
     End Property
 
-    Public Property Participant() As RALRIVEL.Participant.Participant
+    Public Property Participant() As WIC.Participant.Participant
         Get
             Return mParticipant
         End Get
-        Set(ByVal Value As RALRIVEL.Participant.Participant)
+        Set(ByVal Value As WIC.Participant.Participant)
             mParticipant = Value
             mGivenMemberHadAppoinmentScheduled = False
         End Set
@@ -159,13 +159,13 @@ Public Class frmScheduleGroupClass
         InitializeComponent()
     End Sub
     Private Sub LoadMonth()
-        Dim lrefData As RALRIVEL.LocalCache.DictionaryListItems
+        Dim lrefData As WIC.LocalCache.DictionaryListItems
         Try
             ' Detached so that binding the list and clearing the selection do not fire a reload
             ' before the form is ready.
             RemoveHandler cboMonth.SelectedIndexChanged, AddressOf cboMonth_SelectedIndexChanged
 
-            lrefData = RALRIVEL.LocalCache.Dictionary.GetList(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.ApptMonth, False, False)
+            lrefData = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.ApptMonth, False, False)
             lrefData.Sort("SortValue", SortDirection.Ascending)
 
             With cboMonth
@@ -204,23 +204,23 @@ Public Class frmScheduleGroupClass
         End Try
     End Sub
     Private Sub LoadClinic()
-        Dim lServiceSites As New RALRIVEL.Utilities.ServiceSites
+        Dim lServiceSites As New WIC.Utilities.ServiceSites
         Try
             RemoveHandler cboClinic.SelectedIndexChanged, AddressOf cboClinic_SelectedIndexChanged
 
-            Dim lrefData As New RALRIVEL.LocalCache.LocalReferenceData
-            Dim lServiceSitesLocal As New RALRIVEL.Utilities.ServiceSites
-            lrefData.GetData(RALRIVEL.LocalCache.LocalReferenceData.TableEnum.ServiceSite, RALRIVEL.Utilities.Mapping.ServiceSiteMapping.GetMappings, lServiceSitesLocal, Nothing, False)
+            Dim lrefData As New WIC.LocalCache.LocalReferenceData
+            Dim lServiceSitesLocal As New WIC.Utilities.ServiceSites
+            lrefData.GetData(WIC.LocalCache.LocalReferenceData.TableEnum.ServiceSite, WIC.Utilities.Mapping.ServiceSiteMapping.GetMappings, lServiceSitesLocal, Nothing, False)
             Dim lFilters As New Filters
             lFilters.Add(New Filter("AgencyId", OperatorType.Equal, mCurrentAgencyId), ComparerType.And)
-            lServiceSites = CType(lServiceSitesLocal.Search(lFilters), RALRIVEL.Utilities.ServiceSites)
+            lServiceSites = CType(lServiceSitesLocal.Search(lFilters), WIC.Utilities.ServiceSites)
             lrefData = Nothing
             lFilters = Nothing
 
             ' With no service sites for the agency, the combo stays unbound, and later
             ' SelectedValue assignments select nothing.
             If lServiceSites.Count > 0 Then
-                Dim lServiceSite As RALRIVEL.Utilities.ServiceSite
+                Dim lServiceSite As WIC.Utilities.ServiceSite
                 For Each lServiceSite In lServiceSites
                     Dim lServiceSiteString As New System.Text.StringBuilder
                     With lServiceSiteString
@@ -251,18 +251,18 @@ Public Class frmScheduleGroupClass
         End Try
     End Sub
     Private Sub LoadMember()
-        Dim lMemberListItems As New RALRIVEL.Participant.MemberListItems
+        Dim lMemberListItems As New WIC.Participant.MemberListItems
         Try
             RemoveHandler cboMember.SelectedIndexChanged, AddressOf cboMember_SelectedIndexChanged
 
-            lMemberListItems = RALRIVEL.ServiceAgents.Instance.ParticipantServicesAgent.GetMemberListItems(HouseholdId)
+            lMemberListItems = WIC.ServiceAgents.Instance.ParticipantServicesAgent.GetMemberListItems(HouseholdId)
             If lMemberListItems.Count > 0 Then
-                Dim newMemberListItems As New RALRIVEL.Participant.MemberListItems
-                Dim lMemberListItem As RALRIVEL.Participant.MemberListItem
+                Dim newMemberListItems As New WIC.Participant.MemberListItems
+                Dim lMemberListItem As WIC.Participant.MemberListItem
                 For Each lMemberListItem In lMemberListItems
                     Dim lMemberString As New System.Text.StringBuilder
                     With lMemberString
-                        .Append(lMemberListItem.StateRalrivelId)
+                        .Append(lMemberListItem.StateWicId)
                         .Append(" - ")
                         .Append(lMemberListItem.MemberName)
                     End With
@@ -279,7 +279,7 @@ Public Class frmScheduleGroupClass
                     With cboMember
                         .BindingContext = New BindingContext()
                         .DataSource = newMemberListItems
-                        .ValueMember = "StateRalrivelId"
+                        .ValueMember = "StateWicId"
                         .DisplayMember = "MemberName"
                         .SelectedIndex = -1
                     End With
@@ -290,10 +290,10 @@ Public Class frmScheduleGroupClass
                 ' Preselection happens while the handler is detached, so no reschedule lookup
                 ' runs. An original class item's member takes precedence over Participant.
                 If Not mOriginalClassScheduleListItem Is Nothing Then
-                    cboMember.SelectedValue = mOriginalClassScheduleListItem.StateRalrivelId
+                    cboMember.SelectedValue = mOriginalClassScheduleListItem.StateWicId
                 Else
                     If Not mParticipant Is Nothing Then
-                        cboMember.SelectedValue = mParticipant.StateRalrivelId
+                        cboMember.SelectedValue = mParticipant.StateWicId
                     End If
                 End If
 
@@ -319,8 +319,8 @@ Public Class frmScheduleGroupClass
     End Sub
     Private Sub AddAppointments()
         Dim lDataGridTableStyle As New DataGridTableStyle
-        Dim lClassScheduleListItems As New RALRIVEL.Calendar.ClassScheduleListItems
-        Dim lClassScheduleListItem As RALRIVEL.Calendar.ClassScheduleListItem
+        Dim lClassScheduleListItems As New WIC.Calendar.ClassScheduleListItems
+        Dim lClassScheduleListItem As WIC.Calendar.ClassScheduleListItem
         Try
             lDataGridTableStyle.RowHeadersVisible = False
 
@@ -374,7 +374,7 @@ Public Class frmScheduleGroupClass
                 .MinDate = Today
                 ' Bookable range runs from today to GetMonthEndDate of today, one year on.
                 ' LoadYear offers only the current and next year to match.
-                .MaxDate = RALRIVEL.Common.Utilities.GetMonthEndDate(Convert.ToDateTime(Today)).AddYears(1)
+                .MaxDate = WIC.Common.Utilities.GetMonthEndDate(Convert.ToDateTime(Today)).AddYears(1)
 
                 ' And binds tighter than Or, so this reads as three alternatives: MinDate's month,
                 ' MaxDate's month, or anywhere between. Other dates leave the calendar unchanged.
@@ -405,7 +405,7 @@ Public Class frmScheduleGroupClass
         End Try
     End Sub
     Private Sub LoadScheduleMaster()
-        Dim lScheduleMasters As New RALRIVEL.Calendar.ScheduleMasters
+        Dim lScheduleMasters As New WIC.Calendar.ScheduleMasters
         Try
             RemoveHandler cboMonth.SelectedIndexChanged, AddressOf cboMonth_SelectedIndexChanged
 
@@ -414,7 +414,7 @@ Public Class frmScheduleGroupClass
             Dim strEndDate As String = umvGroupClass.CalendarInfo.MaxDate
             ' Loaded for the whole calendar range at mCurrentClinicId, not only for the chosen
             ' month.
-            lScheduleMasters = RALRIVEL.ServiceAgents.Instance.CalendarServicesAgent.GetScheduleMasters(mCurrentAgencyId, mCurrentClinicId, strStartDate, strEndDate)
+            lScheduleMasters = WIC.ServiceAgents.Instance.CalendarServicesAgent.GetScheduleMasters(mCurrentAgencyId, mCurrentClinicId, strStartDate, strEndDate)
 
             mBusinessDays = lScheduleMasters.BusinessDays
             mBusinessHours = lScheduleMasters.BusinessHours
@@ -439,7 +439,7 @@ Public Class frmScheduleGroupClass
         ' Stored times have no colon and are converted here. Times already formatted for the grid
         ' are shown as they are.
         If mOriginalClassScheduleListItem.ClassTime.IndexOf(":") = -1 Then
-            lblOrigTimeVal.Text = RALRIVEL.Common.Utilities.ConvertStringToTime(mOriginalClassScheduleListItem.ClassTime)
+            lblOrigTimeVal.Text = WIC.Common.Utilities.ConvertStringToTime(mOriginalClassScheduleListItem.ClassTime)
         Else
             lblOrigTimeVal.Text = mOriginalClassScheduleListItem.ClassTime
         End If
@@ -448,12 +448,12 @@ Public Class frmScheduleGroupClass
         lblOrigLanguageVal.Text = mOriginalClassScheduleListItem.Language
         cboMember.Text = mOriginalClassScheduleListItem.MemberName
 
-        Dim lMemberListItem As RALRIVEL.Participant.MemberListItem
+        Dim lMemberListItem As WIC.Participant.MemberListItem
         For Each lMemberListItem In mMemberListItems
-            If lMemberListItem.StateRalrivelId = cboMember.SelectedValue Then
-                lblIssuanceFrequencyValue.Text = RALRIVEL.LocalCache.Dictionary.GetListItemDescription(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.IssuanceFrequency, lMemberListItem.IssuanceFrequency, False)
-                lblEducationFrequencyValue.Text = RALRIVEL.LocalCache.Dictionary.GetListItemDescription(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupFrequency, lMemberListItem.FollowupFrequency, False)
-                lblEducationMethodValue.Text = RALRIVEL.LocalCache.Dictionary.GetListItemDescription(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupMethod, lMemberListItem.FollowupMethod, False)
+            If lMemberListItem.StateWicId = cboMember.SelectedValue Then
+                lblIssuanceFrequencyValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.IssuanceFrequency, lMemberListItem.IssuanceFrequency, False)
+                lblEducationFrequencyValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupFrequency, lMemberListItem.FollowupFrequency, False)
+                lblEducationMethodValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupMethod, lMemberListItem.FollowupMethod, False)
             End If
         Next
     End Sub
@@ -466,10 +466,10 @@ Public Class frmScheduleGroupClass
         lblOrigLanguageVal.Text = ""
     End Sub
     Private Sub RefreshClassGrid()
-        Dim lClassScheduleListItem As RALRIVEL.Calendar.ClassScheduleListItem
+        Dim lClassScheduleListItem As WIC.Calendar.ClassScheduleListItem
 
         Try
-            mClassScheduleListItems = RALRIVEL.ServiceAgents.Instance.CalendarServicesAgent.GetClassSchedules(mCurrentAgencyId, mCurrentClinicId, HouseholdId, umvGroupClass.CalendarInfo.ActiveDay.Date)
+            mClassScheduleListItems = WIC.ServiceAgents.Instance.CalendarServicesAgent.GetClassSchedules(mCurrentAgencyId, mCurrentClinicId, HouseholdId, umvGroupClass.CalendarInfo.ActiveDay.Date)
 
             If Not mClassScheduleListItems Is Nothing Then
                 If mClassScheduleListItems.Count > 0 Then
@@ -483,7 +483,7 @@ Public Class frmScheduleGroupClass
                 ' minutes; a 9:30 AM start with Duration 45 ends at 10:15 AM. Verify,
                 ' ScheduleEnrollment and ProcessEnrollMent all split on the first "-" and rely on
                 ' this form. The sort above ran on the raw stored value.
-                lClassScheduleListItem.ClassTime = RALRIVEL.Common.Utilities.ConvertStringToTime(lClassScheduleListItem.ClassTime) + " - " + CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(lClassScheduleListItem.ClassTime)).AddMinutes(lClassScheduleListItem.Duration).ToShortTimeString
+                lClassScheduleListItem.ClassTime = WIC.Common.Utilities.ConvertStringToTime(lClassScheduleListItem.ClassTime) + " - " + CDate(WIC.Common.Utilities.ConvertStringToTime(lClassScheduleListItem.ClassTime)).AddMinutes(lClassScheduleListItem.Duration).ToShortTimeString
 
             Next
 
@@ -519,7 +519,7 @@ Public Class frmScheduleGroupClass
 
                 .NewClassScheduleListItem = mClassScheduleListItem
                 .NewClinicName = cboClinic.Text
-                .StateRalrivelId = cboMember.SelectedValue.ToString()
+                .StateWicId = cboMember.SelectedValue.ToString()
                 .HouseholdId = HouseholdId
 
                 .Mode = mMode
@@ -534,7 +534,7 @@ Public Class frmScheduleGroupClass
                     If Not Me.Participant Is Nothing AndAlso Not mGivenMemberHadAppoinmentScheduled Then
                         ' Compared as Long, so both ids must convert to whole numbers. Once true,
                         ' the flag stays true until Participant is set again.
-                        mGivenMemberHadAppoinmentScheduled = (CType(Me.Participant.StateRalrivelId, Long) = CType(.StateRalrivelId, Long))
+                        mGivenMemberHadAppoinmentScheduled = (CType(Me.Participant.StateWicId, Long) = CType(.StateWicId, Long))
                     End If
                     'if the mode is reschedule
                     If Me.Mode = FormModeEnum.Reschedule Then
@@ -584,12 +584,12 @@ Public Class frmScheduleGroupClass
             LoadClinic()
             LoadMember()
 
-            Dim lMemberListItem As RALRIVEL.Participant.MemberListItem
+            Dim lMemberListItem As WIC.Participant.MemberListItem
             For Each lMemberListItem In mMemberListItems
-                If lMemberListItem.StateRalrivelId = cboMember.SelectedValue Then
-                    lblIssuanceFrequencyValue.Text = RALRIVEL.LocalCache.Dictionary.GetListItemDescription(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.IssuanceFrequency, lMemberListItem.IssuanceFrequency, False)
-                    lblEducationFrequencyValue.Text = RALRIVEL.LocalCache.Dictionary.GetListItemDescription(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupFrequency, lMemberListItem.FollowupFrequency, False)
-                    lblEducationMethodValue.Text = RALRIVEL.LocalCache.Dictionary.GetListItemDescription(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupMethod, lMemberListItem.FollowupMethod, False)
+                If lMemberListItem.StateWicId = cboMember.SelectedValue Then
+                    lblIssuanceFrequencyValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.IssuanceFrequency, lMemberListItem.IssuanceFrequency, False)
+                    lblEducationFrequencyValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupFrequency, lMemberListItem.FollowupFrequency, False)
+                    lblEducationMethodValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupMethod, lMemberListItem.FollowupMethod, False)
                 End If
             Next
 
@@ -608,12 +608,12 @@ Public Class frmScheduleGroupClass
             ldtMinDate = umvGroupClass.CalendarInfo.MinDate
             ldtMaxDate = umvGroupClass.CalendarInfo.MaxDate
 
-            mAppointmentInfo = New RALRIVEL.Calendar.AppointmentInfo
-            mAppointmentInfo.AppointmentMasters = RALRIVEL.ServiceAgents.Instance.CalendarServicesAgent.getAppointmentMasters(mCurrentAgencyId, mCurrentClinicId, mHouseholdId, ldtMinDate, ldtMaxDate)
+            mAppointmentInfo = New WIC.Calendar.AppointmentInfo
+            mAppointmentInfo.AppointmentMasters = WIC.ServiceAgents.Instance.CalendarServicesAgent.getAppointmentMasters(mCurrentAgencyId, mCurrentClinicId, mHouseholdId, ldtMinDate, ldtMaxDate)
             ''to get away from time in dates.
             adjustDatesToZero()
             mDatesBooked = New Hashtable
-            mDatesBookedDS = RALRIVEL.ServiceAgents.Instance.CalendarServicesAgent.IsDatesFullyBooked(mCurrentAgencyId, mCurrentClinicId, ldtMinDate, ldtMaxDate)
+            mDatesBookedDS = WIC.ServiceAgents.Instance.CalendarServicesAgent.IsDatesFullyBooked(mCurrentAgencyId, mCurrentClinicId, ldtMinDate, ldtMaxDate)
 
             Dim row As System.Data.DataRow
             For Each row In mDatesBookedDS.Tables(0).Rows
@@ -624,7 +624,7 @@ Public Class frmScheduleGroupClass
 
             ' The first grid load is for today, before the clinic and any reschedule date are
             ' applied.
-            mClassScheduleListItems = RALRIVEL.ServiceAgents.Instance.CalendarServicesAgent.GetClassSchedules(mCurrentAgencyId, mCurrentClinicId, HouseholdId, System.DateTime.Today)
+            mClassScheduleListItems = WIC.ServiceAgents.Instance.CalendarServicesAgent.GetClassSchedules(mCurrentAgencyId, mCurrentClinicId, HouseholdId, System.DateTime.Today)
 
             If Not mClassScheduleListItems Is Nothing Then
                 If mClassScheduleListItems.Count > 0 Then
@@ -632,9 +632,9 @@ Public Class frmScheduleGroupClass
                 End If
             End If
 
-            Dim lClassScheduleListItem As RALRIVEL.Calendar.ClassScheduleListItem
+            Dim lClassScheduleListItem As WIC.Calendar.ClassScheduleListItem
             For Each lClassScheduleListItem In mClassScheduleListItems
-                lClassScheduleListItem.ClassTime = RALRIVEL.Common.Utilities.ConvertStringToTime(lClassScheduleListItem.ClassTime) + " - " + CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(lClassScheduleListItem.ClassTime)).AddMinutes(lClassScheduleListItem.Duration).ToShortTimeString
+                lClassScheduleListItem.ClassTime = WIC.Common.Utilities.ConvertStringToTime(lClassScheduleListItem.ClassTime) + " - " + CDate(WIC.Common.Utilities.ConvertStringToTime(lClassScheduleListItem.ClassTime)).AddMinutes(lClassScheduleListItem.Duration).ToShortTimeString
             Next
 
             ClearDataGrid()
@@ -742,7 +742,7 @@ Public Class frmScheduleGroupClass
                 lMaxIndex = mClassScheduleListItems.Count - 1
                 For lIndex = 0 To lMaxIndex
                     If dgAppointments.IsSelected(lIndex) Then
-                        mClassScheduleListItem = CType(dgAppointments.DataSource, RALRIVEL.Calendar.ClassScheduleListItems).Item(lIndex)
+                        mClassScheduleListItem = CType(dgAppointments.DataSource, WIC.Calendar.ClassScheduleListItems).Item(lIndex)
                         ' Only classes dated today or earlier get a time check. Classes on a later
                         ' date pass at once.
                         If mClassScheduleListItem.ClassDate <= System.DateTime.Today Then
@@ -815,8 +815,8 @@ Public Class frmScheduleGroupClass
     Private Sub ProcessEnrollMent()
         Dim lNewClassTime As String
         Dim lBooked As Boolean = False
-        Dim lParticipentScheduleListItem As New RALRIVEL.Calendar.ParticipantScheduleListItem
-        Dim lParticipentScheduleListItems As RALRIVEL.Calendar.ParticipantScheduleListItems
+        Dim lParticipentScheduleListItem As New WIC.Calendar.ParticipantScheduleListItem
+        Dim lParticipentScheduleListItems As WIC.Calendar.ParticipantScheduleListItems
         Dim lParticipentScheduleListItemTime As Date
         Dim lClassTime As Date
         Dim lClassEndTime As Date
@@ -832,19 +832,19 @@ Public Class frmScheduleGroupClass
 
             Verify()
 
-            lParticipentScheduleListItems = RALRIVEL.ServiceAgents.Instance.CalendarServicesAgent.GetParticipantAppointmentSchedule(mHouseholdId, String.Empty)
+            lParticipentScheduleListItems = WIC.ServiceAgents.Instance.CalendarServicesAgent.GetParticipantAppointmentSchedule(mHouseholdId, String.Empty)
 
-            Dim lParticipantScheduleListItem As RALRIVEL.Calendar.ParticipantScheduleListItem
+            Dim lParticipantScheduleListItem As WIC.Calendar.ParticipantScheduleListItem
             For Each lParticipantScheduleListItem In lParticipentScheduleListItems
                 ' Only appointments for the selected member on the active calendar day are
                 ' checked.
-                If lParticipantScheduleListItem.StateRalrivelId = CStr(cboMember.SelectedValue).Trim() And lParticipantScheduleListItem.ScheduleDate = umvGroupClass.CalendarInfo.ActiveDay.Date Then
+                If lParticipantScheduleListItem.StateWicId = CStr(cboMember.SelectedValue).Trim() And lParticipantScheduleListItem.ScheduleDate = umvGroupClass.CalendarInfo.ActiveDay.Date Then
                     'bug 1491 need to strip out the after and before times of the class time in order to just compare start times
-                    lTime = RALRIVEL.Common.Utilities.ConvertTimeToString(CDate(mClassScheduleListItem.ClassTime.Substring(0, mClassScheduleListItem.ClassTime.IndexOf("-") - 1)))
-                    lNewClassTime = RALRIVEL.Common.Utilities.ConvertTimeToString(CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(lTime)).AddMinutes(mClassScheduleListItem.Duration))
-                    lParticipentScheduleListItemTime = CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(lParticipantScheduleListItem.ScheduleTime))
-                    lClassTime = CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(lTime.Substring(0, 4)))
-                    lClassEndTime = CDate(RALRIVEL.Common.Utilities.ConvertStringToTime(lNewClassTime.Substring(0, 4)))
+                    lTime = WIC.Common.Utilities.ConvertTimeToString(CDate(mClassScheduleListItem.ClassTime.Substring(0, mClassScheduleListItem.ClassTime.IndexOf("-") - 1)))
+                    lNewClassTime = WIC.Common.Utilities.ConvertTimeToString(CDate(WIC.Common.Utilities.ConvertStringToTime(lTime)).AddMinutes(mClassScheduleListItem.Duration))
+                    lParticipentScheduleListItemTime = CDate(WIC.Common.Utilities.ConvertStringToTime(lParticipantScheduleListItem.ScheduleTime))
+                    lClassTime = CDate(WIC.Common.Utilities.ConvertStringToTime(lTime.Substring(0, 4)))
+                    lClassEndTime = CDate(WIC.Common.Utilities.ConvertStringToTime(lNewClassTime.Substring(0, 4)))
                     If lParticipentScheduleListItemTime >= lClassTime And lParticipentScheduleListItemTime.AddMinutes(lParticipantScheduleListItem.Duration) < lClassTime Then
                         lParticipentScheduleListItem = lParticipantScheduleListItem
                         lBooked = True
@@ -977,7 +977,7 @@ Public Class frmScheduleGroupClass
         Try
             ' The month start is looked up by a yyyyMM key; 2003 and month 9 give "200309". If the
             ' lookup fails, the Date default is returned.
-            lSelectedStartDate = RALRIVEL.Common.Utilities.GetMonthStartDate(newYear & CStr(newMonth).PadLeft(2, "0"c))
+            lSelectedStartDate = WIC.Common.Utilities.GetMonthStartDate(newYear & CStr(newMonth).PadLeft(2, "0"c))
         Catch ex As Exception
             HandleException(ex, Me.Text)
         End Try
@@ -987,12 +987,12 @@ Public Class frmScheduleGroupClass
     ''' True when any resource schedule's AvailabilityDate equals CheckDate exactly, including time
     ''' of day. Used to colour staffed days yellow.
     ''' </summary>
-    Private Function IsResourceAssigned(ByRef AppointmentMasters As RALRIVEL.Calendar.AppointmentMasters, ByVal CheckDate As Date) As Boolean
+    Private Function IsResourceAssigned(ByRef AppointmentMasters As WIC.Calendar.AppointmentMasters, ByVal CheckDate As Date) As Boolean
         Dim lbIsResourceAssigned As Boolean = False
         If AppointmentMasters Is Nothing Or CheckDate = Nothing Then Return lbIsResourceAssigned
 
         With AppointmentMasters
-            Dim lResourceSchedule As RALRIVEL.Calendar.ResourceSchedule
+            Dim lResourceSchedule As WIC.Calendar.ResourceSchedule
             For Each lResourceSchedule In .ResourceSchedules
                 If lResourceSchedule.AvailabilityDate = CheckDate Then
                     Return True
@@ -1059,12 +1059,12 @@ Public Class frmScheduleGroupClass
         Try
             If cboMember.SelectedIndex <> -1 Then
 
-                Dim lMemberListItem As RALRIVEL.Participant.MemberListItem
+                Dim lMemberListItem As WIC.Participant.MemberListItem
                 For Each lMemberListItem In mMemberListItems
-                    If lMemberListItem.StateRalrivelId = cboMember.SelectedValue Then
-                        lblIssuanceFrequencyValue.Text = RALRIVEL.LocalCache.Dictionary.GetListItemDescription(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.IssuanceFrequency, lMemberListItem.IssuanceFrequency, False)
-                        lblEducationFrequencyValue.Text = RALRIVEL.LocalCache.Dictionary.GetListItemDescription(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupFrequency, lMemberListItem.FollowupFrequency, False)
-                        lblEducationMethodValue.Text = RALRIVEL.LocalCache.Dictionary.GetListItemDescription(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupMethod, lMemberListItem.FollowupMethod, False)
+                    If lMemberListItem.StateWicId = cboMember.SelectedValue Then
+                        lblIssuanceFrequencyValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.IssuanceFrequency, lMemberListItem.IssuanceFrequency, False)
+                        lblEducationFrequencyValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupFrequency, lMemberListItem.FollowupFrequency, False)
+                        lblEducationMethodValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.FollowupMethod, lMemberListItem.FollowupMethod, False)
                     End If
                 Next
                 If Mode = FormModeEnum.Reschedule Then
@@ -1074,12 +1074,12 @@ Public Class frmScheduleGroupClass
 
                     ' Searches using the original enrollment's agency, clinic and household, not
                     ' the current selections.
-                    Dim lClassScheduleListItems As RALRIVEL.Calendar.ClassScheduleListItems = RALRIVEL.ServiceAgents.Instance.CalendarServicesAgent.GetClassSchedules(mOriginalClassScheduleListItem.AgencyId, mOriginalClassScheduleListItem.ClinicId, mOriginalClassScheduleListItem.HouseholdId, mFirstClassDay)
+                    Dim lClassScheduleListItems As WIC.Calendar.ClassScheduleListItems = WIC.ServiceAgents.Instance.CalendarServicesAgent.GetClassSchedules(mOriginalClassScheduleListItem.AgencyId, mOriginalClassScheduleListItem.ClinicId, mOriginalClassScheduleListItem.HouseholdId, mFirstClassDay)
 
                     If Not lClassScheduleListItems Is Nothing Then
-                        Dim tmpclassScheduleListItem As RALRIVEL.Calendar.ClassScheduleListItem
+                        Dim tmpclassScheduleListItem As WIC.Calendar.ClassScheduleListItem
                         For Each tmpclassScheduleListItem In lClassScheduleListItems
-                            If tmpclassScheduleListItem.StateRalrivelId = cboMember.SelectedValue Then
+                            If tmpclassScheduleListItem.StateWicId = cboMember.SelectedValue Then
                                 mOriginalClassScheduleListItem = tmpclassScheduleListItem
                                 lFound = True
                                 Exit For
@@ -1151,7 +1151,7 @@ Public Class frmScheduleGroupClass
         Me.Cursor = Cursors.WaitCursor
 
         Try
-            Dim lBusinessDay As RALRIVEL.Calendar.BusinessDay = Nothing
+            Dim lBusinessDay As WIC.Calendar.BusinessDay = Nothing
             If mBusinessDays.Count > 0 Then
                 For Each lBusinessDay In mBusinessDays
                     If DateDiff(DateInterval.Day, lBusinessDay.BusinessDate, Me.umvGroupClass.CalendarInfo.ActiveDay.Date) = 0 Then Exit For
@@ -1180,11 +1180,11 @@ Public Class frmScheduleGroupClass
     Private Sub btnPrevSchClass_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevSchClass.Click
         Me.Cursor = Cursors.WaitCursor
         Dim lfrmPrevClasses As New frmPrevClasses
-        Dim loAppMgr As New RALRIVEL.Shared.Security.ApplicationManager
+        Dim loAppMgr As New WIC.Shared.Security.ApplicationManager
         Dim lDay As Day
         Try
             With lfrmPrevClasses
-                .AgencyId = RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
+                .AgencyId = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
                 .ClinicId = cboClinic.SelectedValue.ToString.Trim()
                 .HouseholdId = HouseholdId
                 .ClassDate = umvGroupClass.CalendarInfo.ActiveDay.Date
@@ -1315,8 +1315,8 @@ Public Class frmScheduleGroupClass
                 uciUltraCalendarInfo.AllowAllDayEvents = True
                 lFilters.Add(New Filter("BusinessDate", OperatorType.Equal, umvGroupClass.CalendarInfo.ActiveDay.Date), ComparerType.And)
 
-                Dim lBusinessDays As RALRIVEL.Calendar.BusinessDays
-                lBusinessDays = CType(mBusinessDays.Search(lFilters), RALRIVEL.Calendar.BusinessDays)
+                Dim lBusinessDays As WIC.Calendar.BusinessDays
+                lBusinessDays = CType(mBusinessDays.Search(lFilters), WIC.Calendar.BusinessDays)
 
                 ' On a non-business or past day the grid still reloads, but Notes stays disabled
                 ' and the date is not remembered as the selection.
@@ -1342,7 +1342,7 @@ Public Class frmScheduleGroupClass
                         If mBusinessDays.Contains(lFilters) Then
                             ' Search(...)(0) has a match here because Contains was checked just
                             ' above.
-                            If mBusinessDays.Search(lFilters)(0).NoteText.ToString.Trim <> String.Empty Then
+                            If CType(mBusinessDays.Search(lFilters), WIC.Calendar.BusinessDays)(0).NoteText.ToString.Trim <> String.Empty Then
                                 btnNotes.Enabled = True
                             End If
                         End If
@@ -1374,7 +1374,7 @@ Public Class frmScheduleGroupClass
         lFilters.Add(New Filter("BusinessDate", OperatorType.Equal, umvGroupClass.CalendarInfo.ActiveDay.Date), ComparerType.And)
         If mBusinessDays.Count > 0 Then
             If CType(mBusinessDays.Contains(lFilters), Boolean) Then
-                If mBusinessDays.Search(lFilters)(0).NoteText.ToString.Trim <> String.Empty Then
+                If CType(mBusinessDays.Search(lFilters), WIC.Calendar.BusinessDays)(0).NoteText.ToString.Trim <> String.Empty Then
                     btnNotes.Enabled = True
                 End If
             End If
@@ -1399,7 +1399,7 @@ Public Class frmScheduleGroupClass
                 LoadAppointmentMasters()
 
                 mDatesBooked = New Hashtable
-                mDatesBookedDS = RALRIVEL.ServiceAgents.Instance.CalendarServicesAgent.IsDatesFullyBooked(mCurrentAgencyId, mCurrentClinicId, umvGroupClass.CalendarInfo.MinDate, umvGroupClass.CalendarInfo.MaxDate)
+                mDatesBookedDS = WIC.ServiceAgents.Instance.CalendarServicesAgent.IsDatesFullyBooked(mCurrentAgencyId, mCurrentClinicId, umvGroupClass.CalendarInfo.MinDate, umvGroupClass.CalendarInfo.MaxDate)
 
                 Dim row As System.Data.DataRow
                 For Each row In mDatesBookedDS.Tables(0).Rows
@@ -1427,8 +1427,8 @@ Public Class frmScheduleGroupClass
         Try
             Dim lStartDate As Date
             Dim lEndDate As Date
-            Dim lBusinessDay As RALRIVEL.Calendar.BusinessDay
-            Dim lHoliday As RALRIVEL.Calendar.Holiday
+            Dim lBusinessDay As WIC.Calendar.BusinessDay
+            Dim lHoliday As WIC.Calendar.Holiday
             lStartDate = pStartDate
             lStartDate = lStartDate.AddDays(-15)
 
@@ -1469,8 +1469,8 @@ Public Class frmScheduleGroupClass
 
             ldtMinDate = umvGroupClass.CalendarInfo.MinDate
             ldtMaxDate = umvGroupClass.CalendarInfo.MaxDate
-            mAppointmentInfo = New RALRIVEL.Calendar.AppointmentInfo
-            mAppointmentInfo.AppointmentMasters = RALRIVEL.ServiceAgents.Instance.CalendarServicesAgent.getAppointmentMasters(mCurrentAgencyId, mCurrentClinicId, mHouseholdId, ldtMinDate, ldtMaxDate)
+            mAppointmentInfo = New WIC.Calendar.AppointmentInfo
+            mAppointmentInfo.AppointmentMasters = WIC.ServiceAgents.Instance.CalendarServicesAgent.getAppointmentMasters(mCurrentAgencyId, mCurrentClinicId, mHouseholdId, ldtMinDate, ldtMaxDate)
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally

@@ -7,6 +7,8 @@ Namespace WIC.Windows.Calendar
         fmSchedule
         fmReschedule
         fmMissed
+        Schedule = fmSchedule
+        Reschedule = fmReschedule
     End Enum
 
     Public Enum AppointmentReportTypeEnum
@@ -15,6 +17,9 @@ Namespace WIC.Windows.Calendar
         arUpcomingAppointmentsReport
         arUpcomingHighRiskApptsReport
         arBreastfeedingWomenPendingPeerCounselor
+        KeptVsMissedAppointmentReport = arKeptVsMissedReport
+        UpcomingAppointmentsReport = arUpcomingAppointmentsReport
+        UpcomingHighRiskAppointmentsReport = arUpcomingHighRiskApptsReport
     End Enum
 
     Public Enum AppointmentNoticeReportTypeEnum
@@ -22,6 +27,8 @@ Namespace WIC.Windows.Calendar
         anrNotice
         anrQueued
         anrSingleMissed
+        Missed = anrMissed
+        Queued = anrQueued
     End Enum
 
 End Namespace

@@ -32,11 +32,11 @@ Partial Public Class frmAppointmentScheduling
             'get all of our reference information
             mLocalReferenceData.GetData(LocalReferenceData.TableEnum.WicStatuses, WIC.Common.Mapping.WicStatusMapping.GetMappings(), CType(wicStatuses, DRALENIA.BPDS.BusinessObjectCollection), Nothing, False)
 
-            Logger.Write("SA - Load - 1.1")
+            WIC.Common.Logger.Write("SA - Load - 1.1")
 
             mDefaultDurations = WIC.ServiceAgents.Instance.CalendarServicesAgent.GetDefaultDurations(mCurrentAgencyId)
 
-            Logger.Write("SA - Load - 1.2")
+            WIC.Common.Logger.Write("SA - Load - 1.2")
 
             ' add the calendar years to the drop down
             RemoveHandler cboYear.SelectedIndexChanged, AddressOf Me.cboYear_SelectedIndexChanged
@@ -53,11 +53,11 @@ Partial Public Class frmAppointmentScheduling
             Me.LoadMonth()
             Me.mIsMonthYearLoaded = True
 
-            Logger.Write("SA - Load - 1.3")
+            WIC.Common.Logger.Write("SA - Load - 1.3")
 
             Me.LoadViewBy()
 
-            Logger.Write("SA - Load - 1.4")
+            WIC.Common.Logger.Write("SA - Load - 1.4")
 
             ' These columns are added on every call, so running this method twice on the same
             ' table throws DuplicateNameException.
@@ -90,28 +90,28 @@ Partial Public Class frmAppointmentScheduling
                 appointmentLookupStartDateTime = appointmentLookupStartDateTime.AddHours(-2)
                 Dim appointmentLookupEndDateTime As New DateTime(Today.Year, Today.Month, Today.Day, 23, 59, 59)
 
-                Logger.Write("SA - Load - 1.4.1")
+                WIC.Common.Logger.Write("SA - Load - 1.4.1")
                 .AppointmentLookup = WIC.ServiceAgents.Instance.CalendarServicesAgent.GetAppointmentLookup(
                     mCurrentAgencyId, mCurrentClinicId, appointmentLookupStartDateTime, appointmentLookupEndDateTime)
-                Logger.Write("SA - Load - 1.4.2")
+                WIC.Common.Logger.Write("SA - Load - 1.4.2")
 
                 'Filter the collection with only the active rows
                 'Exclude the records  while creatig appointment
                 filtersAppointmentType.Add(New Filter("Active", OperatorType.Equal, True), ComparerType.And)
                 ' Only resources flagged Active are kept for booking.
                 mResourceNames = DirectCast(.AppointmentLookup.AppointmentResources.Search(filtersAppointmentType), WIC.Calendar.AppointmentResources)
-                Logger.Write("SA - Load - 1.4.3")
+                WIC.Common.Logger.Write("SA - Load - 1.4.3")
 
                 ' Lets get MemberListItems
                 CType(.AppointmentLookup, WIC.Calendar.ScheduleLookup).MemberListItems = WIC.ServiceAgents.Instance.ParticipantServicesAgent.GetMemberListItems(Me.mHouseholdId)
-                Logger.Write("SA - Load - 1.4.4")
+                WIC.Common.Logger.Write("SA - Load - 1.4.4")
 
                 ' Lets Get the appointment Master Object
                 .AppointmentMasters = WIC.ServiceAgents.Instance.CalendarServicesAgent.getAppointmentMasters(
                     mCurrentAgencyId, mCurrentClinicId, mHouseholdId, CType(startDate, DateTime).AddHours(-2), CType(endDate, DateTime))
-                Logger.Write("SA - Load - 1.4.5")
+                WIC.Common.Logger.Write("SA - Load - 1.4.5")
                 If (Me.OriginalAppointment Is Nothing) Then
-                    Logger.Write("SA - Load - 1.4.6")
+                    WIC.Common.Logger.Write("SA - Load - 1.4.6")
                 Else
                     'Append '00' to the Appointment start time only when
                     '''the start time is in 2300 format and not 1830 format
@@ -121,7 +121,7 @@ Partial Public Class frmAppointmentScheduling
                 End If
             End With
 
-            Logger.Write("SA - Load - 1.5")
+            WIC.Common.Logger.Write("SA - Load - 1.5")
 
             adjustDatesToZero()
 
@@ -129,10 +129,10 @@ Partial Public Class frmAppointmentScheduling
             ' and cboApptType, whose SelectedValue is used there.
             Me.ShowAppointmentLookup(mAppointmentInfo.AppointmentLookup)
 
-            Logger.Write("SA - Load - 1.6")
+            WIC.Common.Logger.Write("SA - Load - 1.6")
 
             Me.ShowAppointmentMasters(mAppointmentInfo.AppointmentMasters)
-            Logger.Write("SA - Load - 1.7")
+            WIC.Common.Logger.Write("SA - Load - 1.7")
 
             If (Not mStateWicId Is Nothing) AndAlso mStateWicId.Length > 0 Then
                 cboMember.SelectedValue = mStateWicId
@@ -146,9 +146,9 @@ Partial Public Class frmAppointmentScheduling
                 Next
             End If
 
-            Logger.Write("SA - Load - 1.8")
+            WIC.Common.Logger.Write("SA - Load - 1.8")
             Me.ShowAppointmentListItems()
-            Logger.Write("SA - Load - 1.9")
+            WIC.Common.Logger.Write("SA - Load - 1.9")
 
             mSelectedCalendarDate = Me.umvAppointmentCalendar.CalendarInfo.ActiveDay.Date
 

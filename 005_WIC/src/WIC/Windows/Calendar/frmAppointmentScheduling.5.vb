@@ -18,7 +18,6 @@ Namespace WIC.Windows.Calendar
 Partial Public Class frmAppointmentScheduling
     Inherits DRALENIA.BPDS.Windows.Forms.Form
 
-    Public Property StateWicId() As String
 
 #Region "Member Variables"
 

@@ -369,7 +369,7 @@ overlap_drill:
                 filter.Add(New BPDS.DataAccess.Filter("BusinessDate", BPDS.DataAccess.OperatorType.EqualTo, Me.umvAppointmentCalendar.CalendarInfo.ActiveDay.Date), BPDS.DataAccess.ComparerType.Or)
                 ' Contains is checked before Search(...).Item(0), so Item(0) is only read when a
                 ' matching business day exists.
-                If mAppointmentInfo.AppointmentMasters.BusinessDays.Count > 0 AndAlso mAppointmentInfo.AppointmentMasters.BusinessDays.Contains(filter) AndAlso mAppointmentInfo.AppointmentMasters.BusinessDays.Search(filter).Item(0).NoteText.length > 0 Then
+                If mAppointmentInfo.AppointmentMasters.BusinessDays.Count > 0 AndAlso mAppointmentInfo.AppointmentMasters.BusinessDays.Contains(filter) AndAlso CType(mAppointmentInfo.AppointmentMasters.BusinessDays.Search(filter), WIC.Calendar.BusinessDays).Item(0).NoteText.length > 0 Then
                     btnNotes.Enabled = True
                 End If
                 ' data is not loaded in appointmentinfo in case of date selection from date picker
@@ -406,7 +406,7 @@ overlap_drill:
         btnNotes.Enabled = False
         Dim filter As New BPDS.DataAccess.Filters
         filter.Add(New BPDS.DataAccess.Filter("BusinessDate", BPDS.DataAccess.OperatorType.EqualTo, Me.umvAppointmentCalendar.CalendarInfo.ActiveDay.Date), BPDS.DataAccess.ComparerType.Or)
-        If mAppointmentInfo.AppointmentMasters.BusinessDays.Count > 0 AndAlso mAppointmentInfo.AppointmentMasters.BusinessDays.Contains(filter) AndAlso mAppointmentInfo.AppointmentMasters.BusinessDays.Search(filter).Item(0).NoteText.length > 0 Then
+        If mAppointmentInfo.AppointmentMasters.BusinessDays.Count > 0 AndAlso mAppointmentInfo.AppointmentMasters.BusinessDays.Contains(filter) AndAlso CType(mAppointmentInfo.AppointmentMasters.BusinessDays.Search(filter), WIC.Calendar.BusinessDays).Item(0).NoteText.length > 0 Then
             btnNotes.Enabled = True
         End If
     End Sub

@@ -320,12 +320,12 @@ Public Class frmGenerateAppointmentNotice
 
                         objAppointmentListItem.Telephone = WIC.Common.Utilities.FormatPhone(objServiceSites(0).Telephone)
 
-                        objAppointmentListItem.MemberAddress = memberaddresslist(0).MailAddress
-                        objAppointmentListItem.MemberCity = memberaddresslist(0).MailCity
-                        objAppointmentListItem.MemberState = memberaddresslist(0).MailState
-                        objAppointmentListItem.MemberZip = WIC.Common.Utilities.FormatZip(memberaddresslist(0).MailZip)
-                        objAppointmentListItem.FirstName = memberaddresslist(0).FirstName
-                        objAppointmentListItem.LastName = memberaddresslist(0).LastName
+                        objAppointmentListItem.MemberAddress = memberaddresslist.Item(0).MailAddress
+                        objAppointmentListItem.MemberCity = memberaddresslist.Item(0).MailCity
+                        objAppointmentListItem.MemberState = memberaddresslist.Item(0).MailState
+                        objAppointmentListItem.MemberZip = WIC.Common.Utilities.FormatZip(memberaddresslist.Item(0).MailZip)
+                        objAppointmentListItem.FirstName = memberaddresslist.Item(0).FirstName
+                        objAppointmentListItem.LastName = memberaddresslist.Item(0).LastName
 
                     End If
                 Next
@@ -795,12 +795,12 @@ Public Class frmGenerateAppointmentNotice
                     Dim tmpmember As New WIC.Participant.MemberAddressInfoListItems
                     tmpmember = CType(objMemberAddressInfoListItems.Search(objFilters1), WIC.Participant.MemberAddressInfoListItems)
                     If tmpmember.Count > 0 Then
-                        objAppointmentListItem.MemberAddress = tmpmember(0).MailAddress
-                        objAppointmentListItem.MemberCity = tmpmember(0).MailCity
-                        objAppointmentListItem.MemberState = tmpmember(0).MailState
-                        objAppointmentListItem.MemberZip = WIC.Common.Utilities.FormatZip(tmpmember(0).MailZip)
-                        objAppointmentListItem.FirstName = tmpmember(0).FirstName
-                        objAppointmentListItem.LastName = tmpmember(0).LastName
+                        objAppointmentListItem.MemberAddress = tmpmember.Item(0).MailAddress
+                        objAppointmentListItem.MemberCity = tmpmember.Item(0).MailCity
+                        objAppointmentListItem.MemberState = tmpmember.Item(0).MailState
+                        objAppointmentListItem.MemberZip = WIC.Common.Utilities.FormatZip(tmpmember.Item(0).MailZip)
+                        objAppointmentListItem.FirstName = tmpmember.Item(0).FirstName
+                        objAppointmentListItem.LastName = tmpmember.Item(0).LastName
                     End If
 
                 Next

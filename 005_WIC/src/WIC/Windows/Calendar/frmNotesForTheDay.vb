@@ -44,6 +44,7 @@ Public Class frmNotesForTheDay
     Public Enum FormTypeEnum
         fmView
         fmEdit
+        Calendar = fmEdit
     End Enum
 
     Public Property BusinessDay() As WIC.Calendar.BusinessDay
@@ -67,7 +68,7 @@ Public Class frmNotesForTheDay
     Private Sub frmNotesForTheDay_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Me.Cursor = Cursors.WaitCursor
-            HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & Common.HelpIntegration.GetHelpPath(Common.HelpIntegration.MainExecutableEnum.WIC, Common.HelpIntegration.MainExecutableModeEnum.Desktop)
+            HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.WIC, WIC.Common.HelpIntegration.MainExecutableModeEnum.Desktop)
             Dim rsrc As New WIC.Common.ResourceManager
             Me.Icon = rsrc.GetIcon(4121D)
             Me.Text = "Notes for the Day - " & Format(Me.mBusinessDay.BusinessDate, "MMMM dd, yyyy")

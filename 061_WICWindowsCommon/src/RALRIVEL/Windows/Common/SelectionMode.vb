@@ -8,5 +8,9 @@ Public Enum SelectionMode
     SingleSelect
     MultiSelect
     NoSelect ' Disable selection which shows grid as Read-only grid
+    SingleRow = SingleSelect
+    FullRow = SingleSelect
+    Cell = SingleSelect
+    InvisibleMultiSelect = MultiSelect
 End Enum
 End Namespace
