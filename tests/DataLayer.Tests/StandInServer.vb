@@ -40,6 +40,7 @@ Public Class StandInServer
         settings.IsOnLine = False
         settings.WicServicesURL = "http://localhost/Wic.Services/"
         settings.LocalDataPath = Path.GetTempPath()
+        settings.SecurityCredentials = "sctBasic"
         settings.T1 = crypto.Encrypt("127.0.0.1," & Port, key, vector)
         settings.T2 = crypto.Encrypt("WIC", key, vector)
         settings.T3 = crypto.Encrypt("wic", key, vector)

@@ -1,0 +1,30 @@
+Imports WIC.Shared.Security
+
+''' <summary>The login of WicSessionManager, offline against the clinic's local database.</summary>
+Public Class ApplicationManagerTests
+    Implements IClassFixture(Of StandInServer)
+
+    Private ReadOnly mServer As StandInServer
+
+    Public Sub New(server As StandInServer)
+        mServer = server
+        mServer.UseAsLocalDatabase()
+    End Sub
+
+    Private Sub AddUser(userId As String, inactiveDate As Date)
+        Dim password As String = New ApplicationManager().Encrypt("Secret123")
+        mServer.NewHelper().ExecuteNonQuery(String.Format("INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, ACTIVE, INACTIVEDATE, PASSWORDSETDATE) VALUES ('{0}', '{1}', 'Ann', 'Lee', 'N', '{2:MM/dd/yyyy}', '{3:MM/dd/yyyy}')", userId, password, inactiveDate, Today))
+    End Sub
+
+    <Fact>
+    Public Sub ALoginChecksTheAccountIsActiveThenTheCaseSensitivePassword()
+        AddUser("clerk1", Today.AddYears(1))
+        AddUser("clerk2", Today.AddDays(-1))
+
+        Assert.Equal(LoginResultType.Success, ApplicationManager.LoginAutomatically("clerk1", "Secret123").ResultType)
+        Assert.Equal("clerk1", New AuthenticationManager().CurrentUser.UserId)
+        Assert.Equal(LoginResultType.InvalidPassword, ApplicationManager.LoginAutomatically("clerk1", "secret123").ResultType)
+        Assert.Equal(LoginResultType.InactiveUserID, ApplicationManager.LoginAutomatically("clerk2", "wrong").ResultType)
+    End Sub
+
+End Class
