@@ -17,7 +17,9 @@ runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.conso
 export MONO_IOMAP=all
 passed=0; failed=0
 for dll in bin/*.Tests.dll; do
-    out=$(xvfb-run -a mono "$runner" "$dll" -noshadow 2>&1) || true
+    log=$(mktemp)
+    xvfb-run -a mono "$runner" "$dll" -noshadow > "$log" 2>&1 || true
+    out=$(cat "$log"); rm -f "$log"
     echo "$out"
     line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -1)
     [ -n "$line" ] || { echo "no test summary from $dll"; exit 1; }

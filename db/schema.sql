@@ -8198,15 +8198,13 @@ CREATE TABLE V_STAFFINGASSIGNMENTS (
     PRIMARY KEY (USERID)
 );
 
--- V_USERLOCATIONS (a view in the product; a table here): WIC/Security/Mapping/UserLocationMapping.vb
-CREATE TABLE V_USERLOCATIONS (
-    LocationID int NOT NULL,
-    ServiceSiteID varchar(3) NULL,
-    AgencyID varchar(3) NULL,
-    UserID varchar(20) NULL,
-    CheckoutUser varchar(10) NULL,
-    PRIMARY KEY (LocationID)
-);
+-- V_USERLOCATIONS: WIC/Security/Mapping/UserLocationMapping.vb; the locations a user holds a role at
+-- (USERLOCATIONROLE), with the clinic's checkout user (SERVICESITE).
+CREATE VIEW V_USERLOCATIONS AS
+SELECT DISTINCT l.LocationID, l.ServiceSiteID, l.AgencyID, r.USERID AS UserID, s.CHECKOUTUSER AS CheckoutUser
+FROM LOCATION l
+INNER JOIN USERLOCATIONROLE r ON r.LOCATIONID = l.LocationID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = l.AgencyID AND s.SERVICESITEID = l.ServiceSiteID;
 
 -- ======== 059_WICVendor
 
@@ -10683,3 +10681,12 @@ CREATE TABLE WHOLESALER (
 
 -- V_EOD_SYSTEMDATETIME: the database's clock, which end-of-day processing (041 BatchProcessManager) stamps its changes with.
 CREATE VIEW V_EOD_SYSTEMDATETIME AS SELECT GETDATE() AS SystemDTTM;
+
+-- OfflineClinicFlag: the local (MIMETO) server's flag of the clinics working offline; WicSessionManager (031
+-- Startup.vb) and WIC.Utilities.SystemManager.IsAtleastOneClinicOffline count its rows with IsOffline = '1'.
+CREATE TABLE OfflineClinicFlag (
+    AgencyID varchar(3) NOT NULL,
+    ServiceSiteID varchar(3) NOT NULL,
+    IsOffline varchar(1) NULL,
+    PRIMARY KEY (AgencyID, ServiceSiteID)
+);

@@ -241,4 +241,5 @@ Public Enum ApplicationTypeEnum
     atDataSyncState = 0
     atParticipantListState = 1
     atSessionState = 2
+    WicShell = atDataSyncState
 End Enum

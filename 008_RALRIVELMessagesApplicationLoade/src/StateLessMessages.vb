@@ -220,4 +220,8 @@ Public Enum ApplicationLoadResult
     alrFailEnumType = 2
     alrCancelEnumType = 3
     alrRunningEnumType = 4
+    Successful = alrSuccessEnumType
+    Failed = alrFailEnumType
+    Aborted = alrCancelEnumType
+    Ignored = alrRunningEnumType
 End Enum

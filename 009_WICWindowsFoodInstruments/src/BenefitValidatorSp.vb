@@ -41,7 +41,7 @@ Public Class BenefitValidatorSp
     ' Returns: Log -
     ' Notes:
     '****************************************************************
-    Public Function ProcessChecksForOnsiteMember(ByVal onSiteListItems As List(Of BenefitvalidatorBase.BatchHH), ByVal BatchID As Integer, ByVal lstValidStateWicIDs As List(Of String), ByVal retLog As Common.Log) As Common.Log
+    Public Function ProcessChecksForOnsiteMember(ByVal onSiteListItems As List(Of BenefitvalidatorBase.BatchHH), ByVal BatchID As Integer, ByVal lstValidStateWicIDs As List(Of String), ByVal retLog As WIC.Common.Log) As WIC.Common.Log
 
         Dim foodInstrumentIssuanceList As FoodInstrumentIssuanceList
         Dim sB As New Text.StringBuilder
@@ -167,7 +167,7 @@ Public Class BenefitValidatorSp
                                             sB.Append("Printed Benefit for State WIC ID ")
                                             sB.Append(fiSet.StateWicId)
                                             sB.Append(".  ")
-                                            item = New Common.LogItem
+                                            item = New WIC.Common.LogItem
                                             item.EventText = sB.ToString
                                             retLog.Add(item)
                                         End If
@@ -238,7 +238,7 @@ Public Class BenefitValidatorSp
     End Function
 
 
-    Private Sub BatchError(ByRef retLog As Common.Log, ByVal batchid As Integer, ByVal MI As WIC.FoodInstruments.MemberIssuance, Optional ByVal Msg As String = "")
+    Private Sub BatchError(ByRef retLog As WIC.Common.Log, ByVal batchid As Integer, ByVal MI As WIC.FoodInstruments.MemberIssuance, Optional ByVal Msg As String = "")
         Dim BatchIssueError As New WIC.FoodInstruments.BatchIssueError
         BatchIssueError.BatchIssueID = batchid
         BatchIssueError.StateWicID = MI.StateWicId

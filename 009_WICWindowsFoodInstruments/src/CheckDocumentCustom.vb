@@ -1017,31 +1017,31 @@ Public Class CheckDocumentCustom
                 ' the matching BFCxQuantity element. All thirteen pairs and EndOfOrder must be
                 ' present with those attributes.
                 mBFCADescriptionPCLFontString = oLayout.SelectSingleNode("BFCADescription").Attributes.GetNamedItem("Font").Value
-                mBFCARightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCAQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCARightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCAQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCBDesriptionPCLFontString = oLayout.SelectSingleNode("BFCBDescription").Attributes.GetNamedItem("Font").Value
-                mBFCBRightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCBQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCBRightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCBQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCCDesriptionPCLFontString = oLayout.SelectSingleNode("BFCCDescription").Attributes.GetNamedItem("Font").Value
-                mBFCCRightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCCQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCCRightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCCQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCDDesriptionPCLFontString = oLayout.SelectSingleNode("BFCDDescription").Attributes.GetNamedItem("Font").Value
-                mBFCDRightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCDQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCDRightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCDQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCEDesriptionPCLFontString = oLayout.SelectSingleNode("BFCEDescription").Attributes.GetNamedItem("Font").Value
-                mBFCERightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCEQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCERightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCEQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCFDesriptionPCLFontString = oLayout.SelectSingleNode("BFCFDescription").Attributes.GetNamedItem("Font").Value
-                mBFCFRightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCFQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCFRightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCFQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCGDesriptionPCLFontString = oLayout.SelectSingleNode("BFCGDescription").Attributes.GetNamedItem("Font").Value
-                mBFCGRightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCGQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCGRightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCGQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCIDesriptionPCLFontString = oLayout.SelectSingleNode("BFCIDescription").Attributes.GetNamedItem("Font").Value
-                mBFCIRightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCIQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCIRightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCIQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCJDesriptionPCLFontString = oLayout.SelectSingleNode("BFCJDescription").Attributes.GetNamedItem("Font").Value
-                mBFCJRightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCJQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCJRightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCJQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCLDesriptionPCLFontString = oLayout.SelectSingleNode("BFCLDescription").Attributes.GetNamedItem("Font").Value
-                mBFCLRightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCLQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCLRightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCLQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCMDesriptionPCLFontString = oLayout.SelectSingleNode("BFCMDescription").Attributes.GetNamedItem("Font").Value
-                mBFCMRightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCMQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCMRightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCMQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCNDesriptionPCLFontString = oLayout.SelectSingleNode("BFCNDescription").Attributes.GetNamedItem("Font").Value
-                mBFCNRightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCNQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCNRightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCNQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mBFCODesriptionPCLFontString = oLayout.SelectSingleNode("BFCODescription").Attributes.GetNamedItem("Font").Value
-                mBFCORightJustify = Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCOQuantity").Attributes.GetNamedItem("RightJustified").Value)
+                mBFCORightJustify = WIC.Common.Utilities.ConvertStringToBoolean(oLayout.SelectSingleNode("BFCOQuantity").Attributes.GetNamedItem("RightJustified").Value)
                 mEndOfOrderPCLFontString = oLayout.SelectSingleNode("EndOfOrder").Attributes.GetNamedItem("Font").Value
 
                 ' Agency is required under this rule. AgencyServiceSite is optional and, when

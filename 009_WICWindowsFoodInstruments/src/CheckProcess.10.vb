@@ -1,5 +1,5 @@
 Imports System.Text
-Imports CheckDocument
+Imports WIC.Windows.FoodInstruments.CheckDocument
 Imports System.Drawing.Printing
 Imports System.Net
 Imports WIC.BusinessRulesEngine
@@ -291,11 +291,11 @@ Partial Public Class CheckProcess
 
             'If default printers has been selected use the name of the selected default printer
             'If reportPrinter is nothing, use the default checkdocument printer
-            reportPrinter = frmDefaultPrinters.GetReportPrinterName(Settings.PrinterType.BenefitPrinting)
+            reportPrinter = frmDefaultPrinters.GetReportPrinterName(WIC.Shared.Settings.PrinterType.BenefitPrinting)
             If reportPrinter IsNot Nothing Then
                 printerName = reportPrinter.PrinterName
                 ' Get the PaperSourceType base on the printer tray selected from Printer configuration screen
-                checkDocument.PaperSource = frmDefaultPrinters.GetReportTrayKind(Settings.PrinterType.BenefitPrinting)
+                checkDocument.PaperSource = frmDefaultPrinters.GetReportTrayKind(WIC.Shared.Settings.PrinterType.BenefitPrinting)
             Else
                 printerName = String.Empty
             End If

@@ -24,7 +24,7 @@ Partial Public Class CheckProcess
             Dim contactCount As Integer
             ' An empty contact list returns False even when requiredContacts is zero.
             If issuanceMember.EducationContacts.Count > 0 Then
-                For Each contactItem As EducationContact In issuanceMember.EducationContacts
+                For Each contactItem As WIC.FoodInstruments.EducationContact In issuanceMember.EducationContacts
                     ' contact date is greater than or equal to certStartdate and the method was telephone (MethodCode=1)
                     If (contactItem.ContactDate >= issuanceMember.CertStartDate) AndAlso contactItem.MethodCode = 1 Then
                         contactCount += 1
@@ -38,7 +38,7 @@ Partial Public Class CheckProcess
                 ' earliest contact of any method and any date, not only the phone contacts
                 ' counted since cert start. A member short of the required count still passes
                 ' while that earliest contact is 30 days old or less.
-                If DateDiff(DateInterval.Day, issuanceMember.EducationContacts.Item(0).ContactDate, Today) > 30 Then
+                If DateDiff(DateInterval.Day, issuanceMember.EducationContacts.Items(0).ContactDate, Today) > 30 Then
                     Return False
                 End If
             End If

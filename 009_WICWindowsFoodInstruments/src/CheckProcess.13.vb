@@ -45,7 +45,7 @@ Partial Public Class CheckProcess
 
                 'Get all fooditem data and put it into the foodDistributionItems business object collection
                 Dim strFoodDistributionItems As String = _
-                                ServiceInstance.FoodInstrumentServices.GetFoodDistributionItems()
+                                ServiceAgents.ServiceInstance.FoodInstrumentServices.GetFoodDistributionItems()
                 t.fromXML(strFoodDistributionItems, foodDistributionItems)
                 strFoodDistributionItems = Nothing
                 t = Nothing
@@ -254,7 +254,7 @@ Partial Public Class CheckProcess
                                 .ServiceSiteId = memberInfo(0).ClinicId
                                 .AmountBreastfed = memberInfo(0).AmountBreastfeedingCode
 
-                                Dim cert As Certification = ServiceAgents.Instance.ParticipantServicesAgent.GetCertification(theMember.CertificationId)
+                                Dim cert As WIC.Participant.Certification = ServiceAgents.Instance.ParticipantServicesAgent.GetCertification(theMember.CertificationId)
                                 .Priority = cert.AssignedPriorityCode
                                 .SubPriority = cert.AssignedSubpriorityCode
 
@@ -353,7 +353,7 @@ Partial Public Class CheckProcess
 
             For Each fiItem As FoodInstrumentItem In fiArg.FoodInstrumentItems
                 Dim fi As FoodItem = mFoodInfo.GetFoodItem(fiItem.FoodItemId)
-                If fi.BaseFoodCategoryId = BaseFoodCategory.Milk Then
+                If fi.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Milk Then
                     fiItemsMilkSizes = GetItemPurchaseSizes(fiItem.FoodItemId)
                     ' Only multi-size milk with a Quantity 4 size is merged. Multi-size milk
                     ' without one is kept as is but every size must still have a subcategory.

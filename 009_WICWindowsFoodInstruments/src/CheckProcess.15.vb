@@ -111,8 +111,8 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
             ' Runs only when at least one set has rows. The deletion happens before anything
             ' is sent, so a failure later in this call leaves no earlier pending void entries
             ' for the household.
-            ServiceInstance.ParticipantServices().DeleteEbtPendingFoodInstrumentItemDetails(householdID, EBTPendingFITransactionTypes.VOID)
-            ServiceInstance.ParticipantServices().DeleteEbtPendingHouseholds(householdID, EBTPendingHouseHoldTransactionTransTypes.VOID)
+            ServiceAgents.ServiceInstance.ParticipantServices().DeleteEbtPendingFoodInstrumentItemDetails(householdID, EBTPendingFITransactionTypes.VOID)
+            ServiceAgents.ServiceInstance.ParticipantServices().DeleteEbtPendingHouseholds(householdID, EBTPendingHouseHoldTransactionTransTypes.VOID)
         End If
 
         ''call SetEBTBenefits to send Void Sets
@@ -171,7 +171,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                 ' Current sets use transaction code "03" and future sets use "02". The clinic
                 ' ID is formatted to three digits followed by two spaces, so "7" becomes "007
                 ' ". A clinicID that is not numeric makes CInt throw.
-                psSetHouseholdBenefitsResponse = ServiceInstance.ParticipantServices().SaveEBTBenefitMessage("03", householdID, psTransactionDate, psValidationDate, psIssuanceNumber, mUsrClinicID, piRowCount, psConvertGoodResponse, System.Environment.MachineName, mUsrAgencyID, Format(CInt(clinicID), "000  "))
+                psSetHouseholdBenefitsResponse = ServiceAgents.ServiceInstance.ParticipantServices().SaveEBTBenefitMessage("03", householdID, psTransactionDate, psValidationDate, psIssuanceNumber, mUsrClinicID, piRowCount, psConvertGoodResponse, System.Environment.MachineName, mUsrAgencyID, Format(CInt(clinicID), "000  "))
                 ' The response is checked before it is parsed as XML.
                 piConvertGoodToXML.CheckForException(psSetHouseholdBenefitsResponse)
 
@@ -224,7 +224,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                 Dim piQUALATIATranslator As DataSetTranslator
                 ' For any other return code, the message text is looked up with "2010" and the
                 ' code. It is then translated into mQualatiaErrorCode.
-                psQUALATIAErrorMessage = ServiceInstance.FoodInstrumentServices().GetQualatiaErrorMessage("2010", Trim(pobjEBTBenefitMessage.RETURN_CODE))
+                psQUALATIAErrorMessage = ServiceAgents.ServiceInstance.FoodInstrumentServices().GetQualatiaErrorMessage("2010", Trim(pobjEBTBenefitMessage.RETURN_CODE))
                 piQUALATIATranslator = New DataSetTranslator
                 piQUALATIATranslator.CheckForException(psQUALATIAErrorMessage)
                 Dim pQUALATIAErrorTranslator As DRALENIA.BPDS.DataAccess.Translator
@@ -283,7 +283,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                 piConvertGoodToXML.WriteXMLResponse(pobjScriptItemsXML, psResponse)
 
                 'Only send valid issuance numbers to the GUI
-                psSetHouseholdBenefitsResponse = CStr(ServiceInstance.ParticipantServices().SaveFoodInstrumentItemDetails(psResponse, pintSendEBTBenefitMessageFailure))
+                psSetHouseholdBenefitsResponse = CStr(ServiceAgents.ServiceInstance.ParticipantServices().SaveFoodInstrumentItemDetails(psResponse, pintSendEBTBenefitMessageFailure))
 
                 '-- Purpose: Remove the void script item rows from the script data view after
                 '-- sending the ebt benefit issuance transaction to QUALATIA.  All new food instruments
@@ -304,7 +304,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                         ' staff identity captured before the loop.
                         For piFoodInstrumentCnt As Integer = 0 To plstFoodInstruments.Count - 1
                             'Must use a non-call sp to void the food instruments to avoid yet another communication error.
-                            psSetHouseholdBenefitsResponse = ServiceInstance.FoodInstrumentServices().VoidFoodInstrumentEbt(CStr(plstFoodInstruments.Item(piFoodInstrumentCnt).ToString()), Date.Now, "A", psUserID)
+                            psSetHouseholdBenefitsResponse = ServiceAgents.ServiceInstance.FoodInstrumentServices().VoidFoodInstrumentEbt(CStr(plstFoodInstruments.Item(piFoodInstrumentCnt).ToString()), Date.Now, "A", psUserID)
                         Next
                     End If
                 End If
@@ -351,7 +351,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                     pobjScriptItemsXML = pdsScriptItems
 
                     piConvertGoodToXML.WriteXMLResponse(pobjScriptItemsXML, psConvertGoodResponse)
-                    psSetHouseholdBenefitsResponse = ServiceInstance.ParticipantServices().SaveEBTBenefitMessage("02", householdID, psTransactionDate, psValidationDate, psIssuanceNumber, mUsrClinicID, piRowCount, psConvertGoodResponse, System.Environment.MachineName, mUsrAgencyID, Format(CInt(clinicID), "000  "))
+                    psSetHouseholdBenefitsResponse = ServiceAgents.ServiceInstance.ParticipantServices().SaveEBTBenefitMessage("02", householdID, psTransactionDate, psValidationDate, psIssuanceNumber, mUsrClinicID, piRowCount, psConvertGoodResponse, System.Environment.MachineName, mUsrAgencyID, Format(CInt(clinicID), "000  "))
                     piConvertGoodToXML.CheckForException(psSetHouseholdBenefitsResponse)
 
                     psXMLReader = New System.IO.StringReader(psSetHouseholdBenefitsResponse)
@@ -399,7 +399,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                 Else
                     Dim psQUALATIAErrorMessage As String
                     Dim piQUALATIATranslator As DataSetTranslator
-                    psQUALATIAErrorMessage = ServiceInstance.FoodInstrumentServices().GetQualatiaErrorMessage("2010", Trim(pobjEBTBenefitMessage.RETURN_CODE))
+                    psQUALATIAErrorMessage = ServiceAgents.ServiceInstance.FoodInstrumentServices().GetQualatiaErrorMessage("2010", Trim(pobjEBTBenefitMessage.RETURN_CODE))
                     piQUALATIATranslator = New DataSetTranslator
                     piQUALATIATranslator.CheckForException(psQUALATIAErrorMessage)
                     Dim pQUALATIAErrorTranslator As DRALENIA.BPDS.DataAccess.Translator
@@ -449,7 +449,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                     piConvertGoodToXML.WriteXMLResponse(pobjScriptItemsXML, psResponse)
 
                     'Only send valid issuance numbers to the GUI
-                    psSetHouseholdBenefitsResponse = CStr(ServiceInstance.ParticipantServices().SaveFoodInstrumentItemDetails(psResponse, pintSendEBTBenefitMessageFailure))
+                    psSetHouseholdBenefitsResponse = CStr(ServiceAgents.ServiceInstance.ParticipantServices().SaveFoodInstrumentItemDetails(psResponse, pintSendEBTBenefitMessageFailure))
 
                     '-- Purpose: Remove the void script item rows from the script data view after
                     '-- sending the ebt benefit issuance transaction to QUALATIA.  All new food instruments
@@ -469,7 +469,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                         ' stored before the instruments change status.
                         For piFoodInstrumentCnt As Integer = 0 To plstFoodInstruments.Count - 1
                             'Must use a non-call sp to void the food instruments to avoid yet another communication error.
-                            psSetHouseholdBenefitsResponse = ServiceInstance.FoodInstrumentServices().VoidFoodInstrumentEbt(CStr(plstFoodInstruments.Item(piFoodInstrumentCnt).ToString()), Date.Now, "A", psUserID)
+                            psSetHouseholdBenefitsResponse = ServiceAgents.ServiceInstance.FoodInstrumentServices().VoidFoodInstrumentEbt(CStr(plstFoodInstruments.Item(piFoodInstrumentCnt).ToString()), Date.Now, "A", psUserID)
                         Next
                     End If
                 End If
@@ -532,11 +532,11 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                     piConvertGoodToXML.WriteXMLResponse(pobjScriptItemsXML, psResponse)
 
                     ' The failure flag passed here is True, unlike the calls inside the loops.
-                    psSetHouseholdBenefitsResponse = CStr(ServiceInstance.ParticipantServices().SaveFoodInstrumentItemDetails(psResponse, pintSendEBTBenefitMessageFailure))
+                    psSetHouseholdBenefitsResponse = CStr(ServiceAgents.ServiceInstance.ParticipantServices().SaveFoodInstrumentItemDetails(psResponse, pintSendEBTBenefitMessageFailure))
 
                     ' Logging the household as a pending VOID is done only for communication
                     ' failures, and only after the item details are saved.
-                    ServiceInstance.FoodInstrumentServices().EbtVoidLogAsEbtPending(EBTPendingHouseHoldTransactionTransTypes.VOID, householdID, StateWicId, HouseholdChangeId)
+                    ServiceAgents.ServiceInstance.FoodInstrumentServices().EbtVoidLogAsEbtPending(EBTPendingHouseHoldTransactionTransTypes.VOID, householdID, StateWicId, HouseholdChangeId)
                     Return EBTIssuanceReturnCode.UNSPECIFIED_ERROR_CONDITION
 
                 Case EBTIssuanceReturnCode.BENEFIT_ISSUANCE_FAILED

@@ -62,6 +62,8 @@ Partial Public Class CheckProcess
         Vouchers
         DirectDistribution
         EBT
+        ' Dairy-only issuance: check quantities keep their column position (see CheckDocument).
+        eDairy
     End Enum
 
 #End Region
@@ -136,7 +138,7 @@ Partial Public Class CheckProcess
 
             strvalues = ""
             ' set up old household obj to porcess pending void adjustments
-            strvalues = ServiceInstance.ParticipantServices().GetEbtPendingHouseholdsByHouseholdId(mParticipant.Household.HouseholdId, mParticipant.StateWicId)
+            strvalues = ServiceAgents.ServiceInstance.ParticipantServices().GetEbtPendingHouseholdsByHouseholdId(mParticipant.Household.HouseholdId, mParticipant.StateWicId)
             ' An empty reply leaves strOldhousehold empty, which skips the old-household
             ' lookup below.
             If strvalues.Length <> 0 Then
@@ -147,11 +149,11 @@ Partial Public Class CheckProcess
             ' household is found.
             oldHouseholdId = mParticipant.Household.HouseholdId
             If Not IsNothing(strOldhousehold) AndAlso strOldhousehold.Trim <> "" Then
-                strvalues = ServiceInstance.ParticipantServices().GetOldHouseholdId(strOldhousehold)
+                strvalues = ServiceAgents.ServiceInstance.ParticipantServices().GetOldHouseholdId(strOldhousehold)
                 objTranslator.fromXML(strvalues, oldHouseholdId)
             End If
 
-            success = ServiceInstance.ParticipantServices().ResolveEBTPendingVoid(oldHouseholdId, _
+            success = ServiceAgents.ServiceInstance.ParticipantServices().ResolveEBTPendingVoid(oldHouseholdId, _
                                                                      strOldhousehold, _
                                                                      mUsrClinicID, _
                                                                      mUsrAgencyID)
@@ -164,7 +166,7 @@ Partial Public Class CheckProcess
             End If
 
             ' this block will check for pending voids which is stored in fipending void,movedto attice fi and fi table also got the repling ids
-            dsCurrentPurchases = ServiceInstance.ParticipantServices().GetEbtPendingFoodInstrumentItemDetails(oldHouseholdId, Constants.BenefitCategoryCodes.Food)
+            dsCurrentPurchases = ServiceAgents.ServiceInstance.ParticipantServices().GetEbtPendingFoodInstrumentItemDetails(oldHouseholdId, Constants.BenefitCategoryCodes.Food)
             ' Only the first table of the returned data set is read.
             currentPurchasesView = dsCurrentPurchases.Tables(0).DefaultView
 
@@ -253,11 +255,11 @@ Partial Public Class CheckProcess
 
             'Get all the data of the current caseload participant
 
-            strtempData = ServiceInstance.ParticipantServices().GetOldHouseholdId(CStr(mParticipant.GsChangeHouseholdId.HouseholdChangeEbtId))
+            strtempData = ServiceAgents.ServiceInstance.ParticipantServices().GetOldHouseholdId(CStr(mParticipant.GsChangeHouseholdId.HouseholdChangeEbtId))
             objTranslator.fromXML(strtempData, oldhouseholdId)
 
             If oldhouseholdId.Trim.Length > 0 Then
-                strtempData = ServiceInstance.ParticipantServices().GetHousehold(oldhouseholdId)
+                strtempData = ServiceAgents.ServiceInstance.ParticipantServices().GetHousehold(oldhouseholdId)
                 objTranslator.fromXML(strtempData, CType(resulthousehold, Object))
 
             End If
@@ -352,7 +354,7 @@ Partial Public Class CheckProcess
                     objTranslator.toXML(ComplianceBuy, _complianceBuyXML)
                     ' The same ComplianceBuy is saved once per month with that month's dates,
                     ' and each month's set keeps the ID returned by its own save.
-                    _thisFoodInstrumentSet.ComplianceBuyID = ServiceInstance.VendorServices.SaveOnlyComplianceBuy(_complianceBuyXML)
+                    _thisFoodInstrumentSet.ComplianceBuyID = ServiceAgents.ServiceInstance.VendorServices.SaveOnlyComplianceBuy(_complianceBuyXML)
 
                     ' SET FI SET VALUES
                     _thisFoodInstrumentSet.FirstUseDate = ComplianceBuy.FirstDateToUse

@@ -97,7 +97,7 @@ Partial Public Class CheckProcess
 
         Dim result As Boolean = False
 
-        For Each cert As Certification In mi.Certifications
+        For Each cert As WIC.FoodInstruments.Certification In mi.Certifications
             Dim certEndDate As Date = cert.EndDate
             ' A termination date left at the default midnight value counts as unset. Only a
             ' termination earlier than the end date shortens the range.

@@ -633,7 +633,6 @@ Partial Public Class CheckProcess
 	Private mIssuanceNumber As String = String.Empty
 	Private mIssuanceType As IssuanceTypeEnum = IssuanceTypeEnum.Checks
 
-	Public Property Mailed As Boolean
 
 #End Region
 

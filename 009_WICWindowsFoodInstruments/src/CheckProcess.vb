@@ -140,13 +140,6 @@ Partial Public Class CheckProcess
     Private Const NotApplicable As String = "4"
 
 #Region " Enums & Public Classes "
-    ''' <summary>
-    ''' Determines if we are Issuing Checks or Vouchers
-    ''' </summary>
-    Public Enum IssuanceTypeEnum
-        Checks
-        Vouchers
-    End Enum
 #End Region
 
     Private mFoodItemDistributor As FoodItemDistributor

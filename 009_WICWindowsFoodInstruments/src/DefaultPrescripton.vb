@@ -14,7 +14,7 @@ Public Class DefaultPrescripton
 
     Private mComplianceBuy As Boolean
     Private mParticipant As Participant.Participant
-    Private mFoodInfo As New FoodInstruments.FoodInfo
+    Private mFoodInfo As New WIC.FoodInstruments.FoodInfo
 
     ''' <summary>
     ''' These lists live for the whole instance, so an item is reported once even when several
@@ -60,16 +60,16 @@ Public Class DefaultPrescripton
     ' price calculated.
 
     Dim mFoodPrescriptions As New WIC.FoodInstruments.FoodPrescriptions
-    Private selectedFormulaRxItem As FoodInstruments.FoodPrescriptionItem = Nothing
+    Private selectedFormulaRxItem As WIC.FoodInstruments.FoodPrescriptionItem = Nothing
 
 
-    Public ReadOnly Property FoodPrescriptions As FoodInstruments.FoodPrescriptions
+    Public ReadOnly Property FoodPrescriptions As WIC.FoodInstruments.FoodPrescriptions
         Get
             Return mFoodPrescriptions
         End Get
     End Property
 
-    Default Public ReadOnly Property GetPrescriptionForThisDate(Optional ByVal dt As Date = #12:00:00 AM#) As FoodInstruments.FoodPrescription
+    Public ReadOnly Property GetPrescriptionForThisDate(Optional ByVal dt As Date = #12:00:00 AM#) As WIC.FoodInstruments.FoodPrescription
         Get
             ' The default argument equals an unset Date and means today. The first prescription on
             ' that calendar date is returned, or Nothing if there is none.
@@ -107,11 +107,11 @@ Public Class DefaultPrescripton
             Return mRiskFactorReferences
         End Get
     End Property
-    Private mFoodPackageItems As FoodInstruments.FoodPackageItems
-    Private ReadOnly Property oFoodPackageItems() As FoodInstruments.FoodPackageItems
+    Private mFoodPackageItems As WIC.FoodInstruments.FoodPackageItems
+    Private ReadOnly Property oFoodPackageItems() As WIC.FoodInstruments.FoodPackageItems
         Get
             If mFoodPackageItems Is Nothing Then
-                mFoodPackageItems = New FoodInstruments.FoodPackageItems
+                mFoodPackageItems = New WIC.FoodInstruments.FoodPackageItems
                 oLocalReferenceData.GetData(LocalCache.LocalReferenceData.TableEnum.FoodPackageItems, FoodPackageItemMapping.GetMappings, mFoodPackageItems, Nothing, False)
             End If
             Return mFoodPackageItems
@@ -163,7 +163,7 @@ Public Class DefaultPrescripton
                                             , ByVal formulaQty As Decimal _
                                             , ByVal hasBabyFood As Boolean _
                                             , ByVal rxDate As Date _
-                                            , ByVal maximizeFormula As Boolean) As FoodInstruments.FoodPrescriptionItem
+                                            , ByVal maximizeFormula As Boolean) As WIC.FoodInstruments.FoodPrescriptionItem
 
 
         Dim frm As New frmFoodPrescriptionSelectFormula(Nothing _
@@ -172,7 +172,7 @@ Public Class DefaultPrescripton
                                                    , Nothing _
                                                    , formulaQty _
                                                    , hasBabyFood _
-                                                   , BaseFoodCategory.Formula)
+                                                   , WIC.Common.Enums.BaseFoodCategory.Formula)
 
         frm.PrescriptionDate = rxDate
 
@@ -181,7 +181,7 @@ Public Class DefaultPrescripton
 
         If dr = DialogResult.OK Then
 
-            Dim fpi As New FoodInstruments.FoodPrescriptionItem
+            Dim fpi As New WIC.FoodInstruments.FoodPrescriptionItem
 
             fpi.FoodItemId = frm.FoodItemID
             ' A maximize choice takes the dialog's maximum quantity instead of the quantity
@@ -323,7 +323,7 @@ Public Class DefaultPrescripton
         End If
 
     End Function
-    Private Function MessageIfItemQuantityIsZero(ByVal foodRxItem As FoodInstruments.FoodPrescriptionItem) As Boolean
+    Private Function MessageIfItemQuantityIsZero(ByVal foodRxItem As WIC.FoodInstruments.FoodPrescriptionItem) As Boolean
 
         Try
             ' Only exactly zero is recorded.
@@ -360,13 +360,13 @@ Public Class DefaultPrescripton
 
             VerifyDefaultFoodPackageIsForAgeCat(mDefaultFoodPackageId, ci.WicStatusCodeAdjusted, ci.AgeCategoryIdAdjusted)
 
-            Dim fpis As FoodInstruments.FoodPackageItems = GetFoodPackageItems(mDefaultFoodPackageId)
+            Dim fpis As WIC.FoodInstruments.FoodPackageItems = GetFoodPackageItems(mDefaultFoodPackageId)
 
-            Dim oFoodPrescriptionItems As New FoodInstruments.FoodPrescriptionItems
+            Dim oFoodPrescriptionItems As New WIC.FoodInstruments.FoodPrescriptionItems
             'NOTE:  Compliance buSy Script M&D does not include formula
             fp.FoodPrescriptionItems = oFoodPrescriptionItems
 
-            For Each f As FoodInstruments.FoodPackageItem In fpis
+            For Each f As WIC.FoodInstruments.FoodPackageItem In fpis
 
                 If f.FoodItemId <> Nothing Then
 
@@ -378,7 +378,7 @@ Public Class DefaultPrescripton
                     End If
 
                     'ci.targetDate is used for the date
-                    Dim fprescItem As New FoodInstruments.FoodPrescriptionItem(mParticipant.StateWicId, f.FoodItemId, ci.targetDate, f.SuggestedQuantity)
+                    Dim fprescItem As New WIC.FoodInstruments.FoodPrescriptionItem(mParticipant.StateWicId, f.FoodItemId, ci.targetDate, f.SuggestedQuantity)
 
                     CType(fp.FoodPrescriptionItems, ArrayList).Add(fprescItem)
 
@@ -399,9 +399,9 @@ Public Class DefaultPrescripton
 
     End Sub
 
-    Private Function GetFoodPackageItems(ByVal defaultFoodPackageId As Integer) As FoodInstruments.FoodPackageItems
+    Private Function GetFoodPackageItems(ByVal defaultFoodPackageId As Integer) As WIC.FoodInstruments.FoodPackageItems
 
-        Dim fpis As New FoodInstruments.FoodPackageItems
+        Dim fpis As New WIC.FoodInstruments.FoodPackageItems
         Dim filters As New DRALENIA.BPDS.DataAccess.Filters
         filters.Add(New DRALENIA.BPDS.DataAccess.Filter("FOODPACKAGEID", DRALENIA.BPDS.DataAccess.OperatorType.Equals, defaultFoodPackageId), DRALENIA.BPDS.DataAccess.ComparerType.[And])
         Dim ld As New LocalCache.LocalReferenceData
@@ -563,10 +563,10 @@ Public Class DefaultPrescripton
             ' instead of prompting, which keeps a second formula item off the prescription. It
             ' also feeds the later infant packages.
             promptForFormula = False
-            Dim fi As FoodInstruments.FoodItem
-            For Each fpi As FoodInstruments.FoodPrescriptionItem In fp.FoodPrescriptionItems
+            Dim fi As WIC.FoodInstruments.FoodItem
+            For Each fpi As WIC.FoodInstruments.FoodPrescriptionItem In fp.FoodPrescriptionItems
                 fi = mFoodInfo.GetFoodItem(fpi.FoodItemId)
-                If fi.BaseFoodCategoryId = BaseFoodCategory.Formula Then
+                If fi.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
                     selectedFormulaRxItem = fpi
                     Exit For
                 End If
@@ -627,12 +627,12 @@ Public Class DefaultPrescripton
         End If
 
 
-        Dim fpilist As FoodInstruments.FoodPrescriptionItems
+        Dim fpilist As WIC.FoodInstruments.FoodPrescriptionItems
 
-        For Each fpr As FoodInstruments.FoodPrescription In FoodPrescriptions
-            fpilist = New FoodInstruments.FoodPrescriptionItems
+        For Each fpr As WIC.FoodInstruments.FoodPrescription In FoodPrescriptions
+            fpilist = New WIC.FoodInstruments.FoodPrescriptionItems
 
-            For Each i As FoodInstruments.FoodPrescriptionItem In fpr.FoodPrescriptionItems
+            For Each i As WIC.FoodInstruments.FoodPrescriptionItem In fpr.FoodPrescriptionItems
                 ' Items at exactly zero are recorded for a message. Negative quantities are
                 ' dropped without one.
                 If i.ItemQuantity > 0 Then
@@ -788,7 +788,7 @@ Public Class DefaultPrescripton
             ' data is not fully breastfeeding.
             If ci.FullyBreastfeeding = False Then
 
-                Dim frxi As FoodInstruments.FoodPrescriptionItem
+                Dim frxi As WIC.FoodInstruments.FoodPrescriptionItem
                 frxi = selectedFormulaRxItem.Copy()
 
                 Dim fic2 As New FoodItemCalculator2(ci, selectedFormulaRxItem.FoodItemId, fp.FormulaQty, fp.HasBabyFood)
@@ -807,7 +807,7 @@ Public Class DefaultPrescripton
                     ' Reason codes carry their own prescription date, which must match the copied
                     ' item's new date.
                     If frxi.ReasonCodes Is Nothing = False Then
-                        For Each li As FoodInstruments.FoodPrescriptionItemReason In frxi.ReasonCodes
+                        For Each li As WIC.FoodInstruments.FoodPrescriptionItemReason In frxi.ReasonCodes
                             li.PrescriptionDate = fp.PrescriptionDate
                         Next
                     End If
@@ -833,7 +833,7 @@ Public Class DefaultPrescripton
             For n As Integer = foodPrescription.FoodPrescriptionItems.Count - 1 To 0 Step -1
                 fpi = foodPrescription.FoodPrescriptionItems(n)
                 fi = mFoodInfo.GetFoodItem(fpi.FoodItemId)
-                If fi.BaseFoodCategoryId = BaseFoodCategory.Formula Then
+                If fi.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
                     HasPrescriptionAnyFormulaAndRemoveIt = True
                     foodPrescription.FoodPrescriptionItems.RemoveAt(n)
                 End If
@@ -849,10 +849,10 @@ Public Class DefaultPrescripton
                                         , ByVal ci As CalculatorInputData _
                                         , ByRef removedFormula As Boolean? _
                                         , ByRef maximizeFormula As Boolean _
-                                        ) As FoodInstruments.FoodPrescription
+                                        ) As WIC.FoodInstruments.FoodPrescription
         mDefaultFoodPackageId = GetMyDefaultFoodPackageID(certRiskFactors, wicStatusCode, ci)
 
-        Dim fp As FoodInstruments.FoodPrescription = Nothing
+        Dim fp As WIC.FoodInstruments.FoodPrescription = Nothing
         'this function will return blank for WIC status's without a 
         'default food package defined ' one was not built for them in Rx Business Rules
 
@@ -866,14 +866,14 @@ Public Class DefaultPrescripton
             filters1.Add(New DRALENIA.BPDS.DataAccess.Filter("FOODPACKAGEID" _
                                                          , DRALENIA.BPDS.DataAccess.OperatorType.Equals, mDefaultFoodPackageId))
 
-            Dim fpis As New FoodInstruments.FoodPackageItems
+            Dim fpis As New WIC.FoodInstruments.FoodPackageItems
             fpis = oFoodPackageItems.Search(filters1)
 
-            Dim fpi As FoodInstruments.FoodPrescriptionItem
+            Dim fpi As WIC.FoodInstruments.FoodPrescriptionItem
             Dim FoodPrescriptionItems As New WIC.FoodInstruments.FoodPrescriptionItems
             Dim dicPrescriptionItems As New Dictionary(Of Integer, Decimal)
 
-            For Each f As FoodInstruments.FoodPackageItem In fpis
+            For Each f As WIC.FoodInstruments.FoodPackageItem In fpis
 
                 If IsInactiveAndAddToMessageString(f.FoodItemId) Then
                     Continue For
@@ -895,7 +895,7 @@ Public Class DefaultPrescripton
             For Each itemkey As Integer In dicPrescriptionItems.Keys
 
 
-                fpi = New FoodInstruments.FoodPrescriptionItem(mParticipant.StateWicId, itemkey, rangeStart, dicPrescriptionItems(itemkey))
+                fpi = New WIC.FoodInstruments.FoodPrescriptionItem(mParticipant.StateWicId, itemkey, rangeStart, dicPrescriptionItems(itemkey))
 
                 ' Entries without a food item id are dropped.
                 If fpi.FoodItemId <> Nothing Then
@@ -1140,7 +1140,7 @@ Public Class DefaultPrescripton
     End Sub
 
     Private Sub ReduceCategory(ByRef fP As FoodPrescription, ByVal cat As String, ByVal reduction As Decimal)
-        Dim foodI As FoodInstruments.FoodItem
+        Dim foodI As WIC.FoodInstruments.FoodItem
         Dim foodRxI As FoodPrescriptionItem
         Dim foodCat As String
         Dim foodUomValue As Decimal
@@ -1153,12 +1153,12 @@ Public Class DefaultPrescripton
             ' Cheese and milk count as milk products, and cash value and infant fruit and
             ' vegetables count as one combined category, so a reduction for the group spreads over
             ' all its items. cat may also name the item's own category.
-            If foodCat = BaseFoodCategory.Cheese OrElse foodCat = BaseFoodCategory.Milk Then
-                foodCat = BaseFoodCategory.MilkProducts
+            If foodCat = WIC.Common.Enums.BaseFoodCategory.Cheese OrElse foodCat = WIC.Common.Enums.BaseFoodCategory.Milk Then
+                foodCat = WIC.Common.Enums.BaseFoodCategory.MilkProducts
             End If
 
-            If foodCat = BaseFoodCategory.CashValue OrElse foodCat = BaseFoodCategory.InfantFruitAndVeg Then
-                foodCat = BaseFoodCategory.CVBIFnV
+            If foodCat = WIC.Common.Enums.BaseFoodCategory.CashValue OrElse foodCat = WIC.Common.Enums.BaseFoodCategory.InfantFruitAndVeg Then
+                foodCat = WIC.Common.Enums.BaseFoodCategory.CVBIFnV
             End If
             'get lowest unit of measure
             'reduce and adjust
@@ -1192,10 +1192,10 @@ Public Class DefaultPrescripton
         End If
 
         'need to save the FoodPrescription
-        Dim foodPrescriptions As FoodInstruments.FoodPrescriptions = ServiceAgents.Instance.FoodInstrumentServiceAgent.SaveFoodPrescriptions(mFoodPrescriptions)
+        Dim foodPrescriptions As WIC.FoodInstruments.FoodPrescriptions = ServiceAgents.Instance.FoodInstrumentServiceAgent.SaveFoodPrescriptions(mFoodPrescriptions)
 
         'then add to ParticipantFoodPrescriptions
-        For Each oFoodPrescription As FoodInstruments.FoodPrescription In foodPrescriptions
+        For Each oFoodPrescription As WIC.FoodInstruments.FoodPrescription In foodPrescriptions
             ' The participant receives the collection returned by the save call, not
             ' mFoodPrescriptions.
             mParticipant.FoodPrescriptions.Add(oFoodPrescription)

@@ -300,7 +300,7 @@ Public Class FoodItemCalculator2
                                 mMaxRX = Math.Min(mMaxWithFood, mMaxRX)
                             End If
 
-                        Case "I", "K", "O", BaseFoodCategory.InfantFruitAndVeg, BaseFoodCategory.CashValue
+                        Case "I", "K", "O", WIC.Common.Enums.BaseFoodCategory.InfantFruitAndVeg, WIC.Common.Enums.BaseFoodCategory.CashValue
                             ' If the formula on the prescription exceeds what this food
                             ' allows, the item cannot be issued at all.
                             If mFormulaOnRX > MaxFormWithThisFood Then

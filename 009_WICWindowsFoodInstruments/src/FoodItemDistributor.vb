@@ -263,8 +263,8 @@ Public Class FoodItemDistributor
 
         Private Sub InitDescSentences()
             Select Case mFooditem.BaseFoodCategoryId
-                Case BaseFoodCategory.Formula : mHeader = "Formula Distribution: "
-                Case BaseFoodCategory.InfantFruitAndVeg : mHeader = "Infant Fruit and Vegetable Distribution: "
+                Case WIC.Common.Enums.BaseFoodCategory.Formula : mHeader = "Formula Distribution: "
+                Case WIC.Common.Enums.BaseFoodCategory.InfantFruitAndVeg : mHeader = "Infant Fruit and Vegetable Distribution: "
                 Case Else : mHeader = "Food Item Distribution: "
             End Select
 
@@ -303,7 +303,7 @@ Public Class FoodItemDistributor
 
         Private Function GetDescSentence3() As String
             Dim DESC As String = ""
-            If mFooditem.BaseFoodCategoryId = BaseFoodCategory.Formula Then
+            If mFooditem.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
                 DESC = DESC & " The formula chosen reconstitutes to " _
                         & mFooditem.UomConverter.GetBaseToItemConversionFactor().ToString("#.##")
             Else

@@ -505,7 +505,7 @@ Public Class frmAddEBTFI
 
                     If Not oustandingSetsNoSorting Is Nothing AndAlso oustandingSetsNoSorting.Count > 0 Then
                         ' DIVOT add set to certification
-                        Dim cert As Certification = Instance.ParticipantServicesAgent().GetCertification(Participant.Certifications(0).CertificationId)
+                        Dim cert As WIC.Participant.Certification = Instance.ParticipantServicesAgent().GetCertification(Participant.Certifications(0).CertificationId)
 
                         'sort the sets available for this clinic by the last use date
                         oustandingSetsNoSorting.Sort("LastUseDate", SortDirection.DESC)

@@ -88,7 +88,7 @@ Partial Public Class frmCheckSetMgmt
 		If Not mParticipant.Certification Is Nothing Then
             Me.IsValidCert = mParticipant.Certification.IsValid
 			Me.CertEndDate = mParticipant.Certification.EndDate
-            If ParticipantServicesAgent.GetCertification(mParticipant.Certification.CertificationId).AddSetId > 0 Then
+            If Instance.ParticipantServicesAgent.GetCertification(mParticipant.Certification.CertificationId).AddSetId > 0 Then
 				addSetBenefitsAlreadyIssued = True
 			End If
 		End If
@@ -192,7 +192,7 @@ Partial Public Class frmCheckSetMgmt
 
         ' Only sets still outstanding as of today can be replaced. Sets whose DeliverySystemType
         ' is "E" are filtered out and never appear in the grid.
-        outstandingSetList = FoodInstrumentServiceAgent.GetOutstandingSets(Me.mStateWicId, Date.Today, True)
+        outstandingSetList = Instance.FoodInstrumentServiceAgent.GetOutstandingSets(Me.mStateWicId, Date.Today, True)
 
         filters = New Filters
         filters.Add(New Filter("DeliverySystemType", OperatorType.NotEqual, "E"), ComparerType.And)
@@ -486,7 +486,7 @@ Partial Public Class frmCheckSetMgmt
                     If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
                         If Not frm.FoodPrescription Is Nothing Then
-                            Participant.FoodPrescriptions = FoodInstrumentServiceAgent.GetFoodPrescriptions( _
+                            Participant.FoodPrescriptions = Instance.FoodInstrumentServiceAgent.GetFoodPrescriptions( _
                                 Participant.StateWicId, Today, Participant.Member.DateOfBirth)
                             Participant = frm.Participant
 
@@ -517,7 +517,7 @@ Partial Public Class frmCheckSetMgmt
                     If Not prescription Is Nothing Then
                         frm = New frmFoodPrescription2(False, mParticipant, prescription, False, False, False)
                         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                            Participant.FoodPrescriptions = FoodInstrumentServiceAgent.GetFoodPrescriptions(Participant.StateWicId, _
+                            Participant.FoodPrescriptions = Instance.FoodInstrumentServiceAgent.GetFoodPrescriptions(Participant.StateWicId, _
                                 Today, Participant.Member.DateOfBirth)
 
                             'Close and dispose of Modal Form Object
@@ -656,14 +656,14 @@ Partial Public Class frmCheckSetMgmt
         TableStyle.RowHeadersVisible = False
         ' Then, add the columns to the style you created
 
-        Dim boolCol As WIC.Windows.Common.DataGridBoolColumn = WIC.Windows.Common.GuiUtils.AddCheckboxColumnToTableStyle(TableStyle, "IsSelected", "Select", 75, False)
+        WIC.Windows.Common.GuiUtils.AddCheckboxColumnToTableStyle(TableStyle, "IsSelected", "Select", 75, False)
 
         ' AddColumnToTableStyle is a custom function.
-        Dim FirstUseDateCol As WIC.Windows.Common.DataGridTextBoxColumn = WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(TableStyle, "FDTU", "Actual First Date to Use", 100, "", HorizontalAlignment.Left, False)
+        WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(TableStyle, "FDTU", "Actual First Date to Use", 100, "", HorizontalAlignment.Left, False)
 
-        Dim LastUseDateCol As WIC.Windows.Common.DataGridTextBoxColumn = WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(TableStyle, "LDTU", "Last Date To Use", 100, "", HorizontalAlignment.Left, False)
+        WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(TableStyle, "LDTU", "Last Date To Use", 100, "", HorizontalAlignment.Left, False)
 
-        Dim ParticipationMonthCol As WIC.Windows.Common.DataGridTextBoxColumn = WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(TableStyle, "ParticipationDate", "Participation Month/Year", 150, "", HorizontalAlignment.Left, False)
+        WIC.Windows.Common.GuiUtils.AddColumnToTableStyle(TableStyle, "ParticipationDate", "Participation Month/Year", 150, "", HorizontalAlignment.Left, False)
 
         TableStyle.AllowSorting = True
         dgChecks.TableStyles.Add(TableStyle)
@@ -702,7 +702,7 @@ Partial Public Class frmCheckSetMgmt
             mFoodInstrumentIssuanceList = clinicProcess.AddSets(mParticipant, fiSetInfo.PrintedFDTU, fiSetInfo.FDTU, CDate(uccLDTU.Value), pkSizeCde)
         ElseIf radReplaceSet.Enabled AndAlso radReplaceSet.Checked Then
             Dim fiSets As New FoodInstrumentSets
-            fiSets = FoodInstrumentServiceAgent.GetFoodInstrumentSets(Me.SelectedFoodInstrumentSets)
+            fiSets = Instance.FoodInstrumentServiceAgent.GetFoodInstrumentSets(Me.SelectedFoodInstrumentSets)
             clinicProcess.Mailed = chkMailingChecks.Checked
             clinicProcess.BenefitsReprintReason = BenefitsRePrintReasonEnum.Replace
             mFoodInstrumentIssuanceList = clinicProcess.ReplaceSets(Participant, fiSets)
@@ -749,7 +749,7 @@ Partial Public Class frmCheckSetMgmt
             '10661 Note visibility to other clinics
             note.IsProtected = False
 
-            ParticipantServicesAgent.SaveHealthNote(note)
+            Instance.ParticipantServicesAgent.SaveHealthNote(note)
         End If
 
 

@@ -251,16 +251,16 @@ Partial Class frmFoodInstrumentDetail
     Private Sub frmFoodInstrumentDetail_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Cursor = Cursors.WaitCursor
         ' In any other application mode HelpNamespace is left unset.
-        If WIC.Common.Utilities.ApplicationMode = Common.Utilities.ApplicationModeType.IntegratedReleaseXP Then
-            HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & Common.HelpIntegration.GetHelpPath(Common.HelpIntegration.MainExecutableEnum.WinWIC, Common.HelpIntegration.MainExecutableModeEnum.IntegratedReleaseXP)
-        ElseIf WIC.Common.Utilities.ApplicationMode = Common.Utilities.ApplicationModeType.RegularReleaseXP Then
-            HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & Common.HelpIntegration.GetHelpPath(Common.HelpIntegration.MainExecutableEnum.WinWIC, Common.HelpIntegration.MainExecutableModeEnum.RegularReleaseXP)
+        If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.IntegratedReleaseXP Then
+            HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.WinWIC, WIC.Common.HelpIntegration.MainExecutableModeEnum.IntegratedReleaseXP)
+        ElseIf WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.RegularReleaseXP Then
+            HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.WinWIC, WIC.Common.HelpIntegration.MainExecutableModeEnum.RegularReleaseXP)
 
-        ElseIf WIC.Common.Utilities.ApplicationMode = Common.Utilities.ApplicationModeType.NormalRelease Then
-            HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & Common.HelpIntegration.GetHelpPath(Common.HelpIntegration.MainExecutableEnum.WinWIC, Common.HelpIntegration.MainExecutableModeEnum.RegularRelease)
+        ElseIf WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.NormalRelease Then
+            HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.WinWIC, WIC.Common.HelpIntegration.MainExecutableModeEnum.RegularRelease)
         End If
 
-        Dim rm As New Common.ResourceManager
+        Dim rm As New WIC.Common.ResourceManager
         Try
             ' This icon replaces the one set by the designer. Because it is inside the Try, a
             ' failure to load it also skips populating the form.

@@ -220,12 +220,12 @@ Public Class frmFoodInstrumentDisposition
 
         ' Any other application mode leaves HelpNamespace unset, so F1 help has no file to
         ' open.
-        Select Case Utilities.ApplicationMode
-            Case Utilities.ApplicationModeType.HOSOnly
+        Select Case WIC.Common.Utilities.ApplicationMode
+            Case WIC.Common.Utilities.ApplicationModeType.HOSOnly
                 HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.WICHealthOffice, HelpIntegration.MainExecutableModeEnum.HealthOffice)
-            Case Utilities.ApplicationModeType.ClinicAndHOS
+            Case WIC.Common.Utilities.ApplicationModeType.ClinicAndHOS
                 HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.WICHealthOffice, HelpIntegration.MainExecutableModeEnum.ClinicAndHealthOfice)
-            Case Utilities.ApplicationModeType.ClinicOnly
+            Case WIC.Common.Utilities.ApplicationModeType.ClinicOnly
                 HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.WICHealthOffice, HelpIntegration.MainExecutableModeEnum.Clinic)
         End Select
 

@@ -25,7 +25,7 @@ Public Class frmFoodInstrumentSearch
 #Region " Member Variables "
     Private mFIDispositionListItems As WIC.FoodInstruments.FIDispositionListItems
     Private mFoodInstrumentService As WIC.ServiceAgents.FoodInstrumentServices.FoodInstrumentService
-    Private mUtils As Utilities
+    Private mUtils As WIC.Common.Utilities
     Private mBrokenRules As Rules = New Rules
     Private mLocationMode As Boolean
 
@@ -138,7 +138,7 @@ Public Class frmFoodInstrumentSearch
                 ElseIf umeParticipationDate.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim = String.Empty Then
                 Else
                     ' Only month and year are typed, so day 01 is added before the date check.
-                    If Not (Utilities.IsDate(ConvertDate(CStr(umeParticipationDate.Value)))) Then
+                    If Not (WIC.Common.Utilities.IsDate(ConvertDate(CStr(umeParticipationDate.Value)))) Then
                         mBrokenRules.Add(Rule.LevelTypeEnum.Commit, resourceMgr.GetString(10004D), "", CType(Me.umeParticipationDate.Tag, String))
                         Me.umeParticipationDate.Focus()
                     Else
@@ -382,11 +382,11 @@ Public Class frmFoodInstrumentSearch
         Me.Cursor = Cursors.WaitCursor
 
         'Load help namespace
-        If Utilities.ApplicationMode = Utilities.ApplicationModeType.WICOffice Then
+        If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.WICOffice Then
             HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.DTHelp, HelpIntegration.MainExecutableModeEnum.DSNSAAdmin)
-        ElseIf Utilities.ApplicationMode = Utilities.ApplicationModeType.Office Then
+        ElseIf WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.Office Then
             HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.DTHelp, HelpIntegration.MainExecutableModeEnum.LocalAgency)
-        ElseIf Utilities.ApplicationMode = Utilities.ApplicationModeType.Clinic Then
+        ElseIf WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.Clinic Then
             HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.DTHelp, HelpIntegration.MainExecutableModeEnum.Clinic)
         End If
 
@@ -572,7 +572,7 @@ Public Class frmFoodInstrumentSearch
         Handles txtSerialNumber.KeyPress
         ' Setting Handled to True swallows any key the utility rejects, so it never reaches the
         ' text box.
-        e.Handled = Not Utilities.IsNumericCharacter(AscW(e.KeyChar()))
+        e.Handled = Not WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar()))
     End Sub
 
     'Adds zeros in front of the State WIC ID
@@ -587,7 +587,7 @@ Public Class frmFoodInstrumentSearch
 
     Private Sub txtStateWICID_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
     Handles txtStateWICID.KeyPress
-        e.Handled = Not Utilities.IsAlphanumericId(AscW(e.KeyChar))
+        e.Handled = Not WIC.Common.Utilities.IsAlphanumericId(AscW(e.KeyChar))
     End Sub
 
     'Adds zeros in front of the Household ID
@@ -602,7 +602,7 @@ Public Class frmFoodInstrumentSearch
 
     Private Sub txtHouseholdID_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
     Handles txtHouseholdID.KeyPress
-        e.Handled = Not Utilities.IsAlphanumericId(AscW(e.KeyChar))
+        e.Handled = Not WIC.Common.Utilities.IsAlphanumericId(AscW(e.KeyChar))
     End Sub
 
 #End Region

@@ -280,7 +280,7 @@ Public Class frmFoodPrescription2
         mBaseLimits = ServiceAgents.Instance.FoodInstrumentServiceAgent.GetBaseCatLimitInfo(mCalcInput.WicStatusCodeAdjusted, mCalcInput.AgeCategoryIdAdjusted, mCalcInput.BreastfeedingAmount, mCalcInput.MotherOfMultiplesYN, mCalcInput.HasFoodPackageIII, True)
 
         ' set the Maximum based on Base Food Category dialog box
-        lblMaximumValue.Text = Format(mBaseLimits(BaseFoodCategory.MilkProducts).BaseMaxQty, "#0.##")
+        lblMaximumValue.Text = Format(mBaseLimits(WIC.Common.Enums.BaseFoodCategory.MilkProducts).BaseMaxQty, "#0.##")
     End Sub
 
     Private Sub frmFoodPrescription_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -372,7 +372,7 @@ Public Class frmFoodPrescription2
             If DefaultRX.DialogCanceled() Then
                 Exit Sub
             Else
-                Dim fprx As FoodPrescription = DefaultRX.FoodPrescription(uccEffectiveDate.Value)
+                Dim fprx As FoodPrescription = DefaultRX.GetPrescriptionForThisDate(uccEffectiveDate.Value)
                 If fprx Is Nothing Then
                     If mCalcInput.WicStatusCodeAdjusted = WIC.Common.Enums.WicStatusCode.Infant AndAlso mCalcInput.FullyBreastfeeding() Then
                         MsgBox("No default prescription available. The infant is exclusively breastfeeding and is not old enough for default cereal or juice.", MsgBoxStyle.Information, Me.Text)
@@ -461,7 +461,7 @@ Public Class frmFoodPrescription2
 
     Private Function GetFoodItemDiscriptionForGrid(ByVal fi As FoodItem, ByVal Qty As Decimal) As String
         Dim strVal As String = fi.Description
-        If fi.BaseFoodCategoryId = BaseFoodCategory.Milk OrElse fi.BaseFoodCategoryId = BaseFoodCategory.Cheese Then
+        If fi.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Milk OrElse fi.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Cheese Then
             Dim dQty As Decimal = fi.UomConverter.ConvertFoodItemQtyToBase(Qty)
             If fi.MilkSubstitutionType <> "" Then
                 ' Only milk and cheese items that have a substitution type get this suffix. For
@@ -512,7 +512,7 @@ Public Class frmFoodPrescription2
             Dim fi As FoodItem = mFoodInfo.GetFoodItem(intID)
 
             Dim bAdjustFormula As Boolean = False
-            If fi.BaseFoodCategoryId = BaseFoodCategory.Formula AndAlso _
+            If fi.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula AndAlso _
                 mCalcInput.WicStatusCodeAdjusted = WIC.Common.Enums.WicStatusCode.Infant AndAlso _
                 mCalcInput.HasFoodPackageIII AndAlso mCalcInput.IsInfant6to12 AndAlso HasBabyFood Then
                 Dim strMsg As String = "Infant is over 6 months receiving Food Package III." & vbCrLf & vbCrLf & _
@@ -800,7 +800,7 @@ Public Class frmFoodPrescription2
             If Not LC.OK() Then
                 bNeedSpecialRx = True
 
-                If Cat = BaseFoodCategory.CVBIFnV Then
+                If Cat = WIC.Common.Enums.BaseFoodCategory.CVBIFnV Then
                     msg &= String.Format("The {0} exceeds Base Food item limits.  ", GetBaseFoodCategoryDesc(Cat))
                 Else
                     msg &= String.Format("Category {0} exceeds Base Food item limits.  ", GetBaseFoodCategoryDesc(Cat))
@@ -1055,7 +1055,7 @@ Public Class frmFoodPrescription2
             If calc.WicStatusCodeAdjusted = WIC.Common.Enums.WicStatusCode.Infant Then
                 For i As Integer = prx.FoodPrescriptionItems.Count - 1 To 0 Step -1
                     Dim fi As FoodItem = mFoodInfo.GetFoodItem(prx.FoodPrescriptionItems(i).FoodItemId)
-                    If fi.BaseFoodCategoryId = BaseFoodCategory.Formula Then
+                    If fi.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
                         If lstDel.Contains(fi.FoodItemId) Then
                             prx.FoodPrescriptionItems.RemoveAt(i)
                             bChanged = True
@@ -1066,7 +1066,7 @@ Public Class frmFoodPrescription2
                 For Each fpri As FoodPrescriptionItem In FoodPrescription.FoodPrescriptionItems
                     Dim fi As FoodItem = mFoodInfo.GetFoodItem(fpri.FoodItemId)
 
-                    If fi.BaseFoodCategoryId = BaseFoodCategory.Formula Then
+                    If fi.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
 
                         If lstMod.Contains(fi.FoodItemId) Then
                             'get the fic for the future prescription
@@ -1170,7 +1170,7 @@ Public Class frmFoodPrescription2
             fltr.Add(New Filter("WicStatus", OperatorType.Equal, mCalcInput.WicStatusCodeAdjusted), ComparerType.And)
             fltr.Add(New Filter("AgeCategoryId", OperatorType.Equal, mCalcInput.AgeCategoryIdAdjusted), ComparerType.And)
             lrd.GetData(LocalReferenceData.TableEnum.RiskFactorReference, WIC.Participant.Mapping.RiskFactorReferenceMapping.GetMappings, rfr, fltr, False)
-            rrd = rfr.GetIntersection(ServiceAgents.Instance().ParticipantServicesAgent().GetCertificationRiskFactors(mParticipant.Certification.CertificationId), False, True)
+            rrd = rfr.GetIntersection(ServiceAgents.Instance.ParticipantServicesAgent().GetCertificationRiskFactors(mParticipant.Certification.CertificationId), False, True)
             rrd.Sort("PriorityCode", SortDirection.Ascending)
         End If
 
@@ -1323,46 +1323,46 @@ Public Class frmFoodPrescription2
 
         Dim milkProductQtyBase As Decimal = 0
         Dim lstMilk As New Generic.List(Of DataGridViewRow)
-        If dicBaseSums.ContainsKey(BaseFoodCategory.Milk) Then
-            milkProductQtyBase += dicBaseSums(BaseFoodCategory.Milk)
-            lstMilk.AddRange(dicBaseList(BaseFoodCategory.Milk))
+        If dicBaseSums.ContainsKey(WIC.Common.Enums.BaseFoodCategory.Milk) Then
+            milkProductQtyBase += dicBaseSums(WIC.Common.Enums.BaseFoodCategory.Milk)
+            lstMilk.AddRange(dicBaseList(WIC.Common.Enums.BaseFoodCategory.Milk))
         End If
-        If dicBaseSums.ContainsKey(BaseFoodCategory.Cheese) Then
-            milkProductQtyBase += dicBaseSums(BaseFoodCategory.Cheese)
-            lstMilk.AddRange(dicBaseList(BaseFoodCategory.Cheese))
+        If dicBaseSums.ContainsKey(WIC.Common.Enums.BaseFoodCategory.Cheese) Then
+            milkProductQtyBase += dicBaseSums(WIC.Common.Enums.BaseFoodCategory.Cheese)
+            lstMilk.AddRange(dicBaseList(WIC.Common.Enums.BaseFoodCategory.Cheese))
         End If
         If milkProductQtyBase > 0 Then
             ' MilkProducts is a combined key, added only when milk plus cheese is above zero. For
             ' example, Milk 4 plus Cheese 1 gives MilkProducts 5, and with a maximum of 6 the
             ' Remaining label shows 1.
-            dicBaseSums.Add(BaseFoodCategory.MilkProducts, milkProductQtyBase)
-            dicBaseList.Add(BaseFoodCategory.MilkProducts, lstMilk)
+            dicBaseSums.Add(WIC.Common.Enums.BaseFoodCategory.MilkProducts, milkProductQtyBase)
+            dicBaseList.Add(WIC.Common.Enums.BaseFoodCategory.MilkProducts, lstMilk)
         End If
 
         Dim cvbifnvQtyBase As Decimal = 0
         Dim lstJuice As New Generic.List(Of DataGridViewRow)
-        If dicBaseSums.ContainsKey(BaseFoodCategory.CashValue) Then
-            cvbifnvQtyBase += dicBaseSums(BaseFoodCategory.CashValue)
-            lstJuice.AddRange(dicBaseList(BaseFoodCategory.CashValue))
+        If dicBaseSums.ContainsKey(WIC.Common.Enums.BaseFoodCategory.CashValue) Then
+            cvbifnvQtyBase += dicBaseSums(WIC.Common.Enums.BaseFoodCategory.CashValue)
+            lstJuice.AddRange(dicBaseList(WIC.Common.Enums.BaseFoodCategory.CashValue))
         End If
         'Note the 0.45 factor used in the UomConverter is not compatibe with the 0.47 factor used in the cost  so the adjustedIFV 
         'value is converted to bases
-        If dicBaseSums.ContainsKey(BaseFoodCategory.InfantFruitAndVeg) Then
-            cvbifnvQtyBase += UomConverter.MtoL(mCalcInput.WicStatusCodeAdjusted, mCalcInput.BreastfeedingAmount, dicBaseSums(BaseFoodCategory.InfantFruitAndVeg))
+        If dicBaseSums.ContainsKey(WIC.Common.Enums.BaseFoodCategory.InfantFruitAndVeg) Then
+            cvbifnvQtyBase += UomConverter.MtoL(mCalcInput.WicStatusCodeAdjusted, mCalcInput.BreastfeedingAmount, dicBaseSums(WIC.Common.Enums.BaseFoodCategory.InfantFruitAndVeg))
 
-            lstJuice.AddRange(dicBaseList(BaseFoodCategory.InfantFruitAndVeg))
+            lstJuice.AddRange(dicBaseList(WIC.Common.Enums.BaseFoodCategory.InfantFruitAndVeg))
         End If
         If cvbifnvQtyBase > 0 Then
-            dicBaseSums.Add(BaseFoodCategory.CVBIFnV, cvbifnvQtyBase)
-            dicBaseList.Add(BaseFoodCategory.CVBIFnV, lstJuice)
+            dicBaseSums.Add(WIC.Common.Enums.BaseFoodCategory.CVBIFnV, cvbifnvQtyBase)
+            dicBaseList.Add(WIC.Common.Enums.BaseFoodCategory.CVBIFnV, lstJuice)
         End If
 
-        If dicBaseSums.ContainsKey(BaseFoodCategory.MilkProducts) Then
-            lblAllocatedValue.Text = Format(dicBaseSums(BaseFoodCategory.MilkProducts), "#0.##")
+        If dicBaseSums.ContainsKey(WIC.Common.Enums.BaseFoodCategory.MilkProducts) Then
+            lblAllocatedValue.Text = Format(dicBaseSums(WIC.Common.Enums.BaseFoodCategory.MilkProducts), "#0.##")
             ' The maximum is read back from the label text, so LoadData must have set it to a
             ' number CDbl can parse. Remaining goes negative when the allocation exceeds the
             ' maximum.
-            lblRemainingValue.Text = Format((CDbl(lblMaximumValue.Text) - dicBaseSums(BaseFoodCategory.MilkProducts)), "#0.##")
+            lblRemainingValue.Text = Format((CDbl(lblMaximumValue.Text) - dicBaseSums(WIC.Common.Enums.BaseFoodCategory.MilkProducts)), "#0.##")
         Else
             lblAllocatedValue.Text = "0"
             lblRemainingValue.Text = "0"
@@ -1383,10 +1383,10 @@ Public Class frmFoodPrescription2
     ''' Any other unknown ID throws.
     ''' </summary>
     Private Function GetBaseFoodCategoryDesc(ByVal id As String) As String
-        If id = BaseFoodCategory.MilkProducts Then
+        If id = WIC.Common.Enums.BaseFoodCategory.MilkProducts Then
             Return "Milk Products"
         End If
-        If id = BaseFoodCategory.CVBIFnV Then
+        If id = WIC.Common.Enums.BaseFoodCategory.CVBIFnV Then
             Return "combined Cash Value Benefit/Infant Fruits and Vegetable"
         End If
         Dim bfc As BaseFoodCategories

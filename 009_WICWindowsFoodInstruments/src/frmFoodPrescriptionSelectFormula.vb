@@ -93,7 +93,7 @@ Public Class frmFoodPrescriptionSelectFormula
         ' An empty category defaults to Formula. It drives the limits, the item filter and the
         ' title.
         If mPreSelectedbaseFoodCategoryId = "" Then
-            mPreSelectedbaseFoodCategoryId = Common.Enums.BaseFoodCategory.Formula
+            mPreSelectedbaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula
         End If
 
         mParticipant = participant
@@ -106,7 +106,7 @@ Public Class frmFoodPrescriptionSelectFormula
         If Not icon Is Nothing Then
             Me.Icon = icon
         Else
-            Me.Icon = Common.ResourceManager.Icons(Common.ResourceManager.IconResourceLocatorTypeEnum.Prescription)
+            Me.Icon = WIC.Common.ResourceManager.Icons(WIC.Common.ResourceManager.IconResourceLocatorTypeEnum.Prescription)
         End If
 
     End Sub
@@ -163,7 +163,7 @@ Public Class frmFoodPrescriptionSelectFormula
 
 
 
-        Me.Cursor = Windows.Forms.Cursors.WaitCursor
+        Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Try
 
             Verify()
@@ -171,7 +171,7 @@ Public Class frmFoodPrescriptionSelectFormula
             ' stays open.
             If mRulesBroken.Count = 0 Then
                 If UpdateFoodPrescriptionItemOKToContinue() Then
-                    Me.DialogResult = Windows.Forms.DialogResult.OK
+                    Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Else
                     ' Leaves the dialog open with no result. The Finally block still restores the
                     ' cursor.
@@ -182,14 +182,14 @@ Public Class frmFoodPrescriptionSelectFormula
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
-            Me.Cursor = Windows.Forms.Cursors.Default
+            Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
     End Sub
 
 
     Private Sub frmSelectFormula_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim resMgr As New Common.ResourceManager()
-        Me.Cursor = Windows.Forms.Cursors.WaitCursor
+        Dim resMgr As New WIC.Common.ResourceManager()
+        Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Try
             GetFormulaItemsByType()
             rdoContract.Checked = True
@@ -208,7 +208,7 @@ Public Class frmFoodPrescriptionSelectFormula
                             rdoSpecial.Checked = True
                             ControlEnable()
                         End If
-                        If mCalcInput.WicStatusCodeAdjusted = Common.Enums.WicStatusCode.Infant Then rdoSpecial.Checked = True
+                        If mCalcInput.WicStatusCodeAdjusted = WIC.Common.Enums.WicStatusCode.Infant Then rdoSpecial.Checked = True
                     End If
 
                     ' When the contract list is empty, non-contract is chosen if it has items.
@@ -237,7 +237,7 @@ Public Class frmFoodPrescriptionSelectFormula
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
-            Me.Cursor = Windows.Forms.Cursors.Default
+            Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
     End Sub
 
@@ -301,7 +301,7 @@ Public Class frmFoodPrescriptionSelectFormula
             End If
             ' When no active item matches the category and date, the dialog closes with Abort.
             If formulaItems.Count = 0 Then
-                Me.DialogResult = Windows.Forms.DialogResult.Abort
+                Me.DialogResult = System.Windows.Forms.DialogResult.Abort
                 Me.Close()
             End If
             'This list keeps track of which items are inserted into the items collection so we do not allow duplicates
@@ -323,7 +323,7 @@ Public Class frmFoodPrescriptionSelectFormula
                             mContactSelectFormulas.Add(New Formula(aFormulaItem, _
                                         dicFIC.Item(aFormulaItem.FoodItemId).InitialQty, True, dicFIC.Item(aFormulaItem.FoodItemId).MaxQty))
 
-                        Case Common.Enums.FormulaTypeEnum.NonContactFlag
+                        Case WIC.Common.Enums.FormulaTypeEnum.NonContactFlag
                             mNonContactSelectFormulas.Add(New Formula(aFormulaItem, _
                                                         dicFIC.Item(aFormulaItem.FoodItemId).InitialQty, True, dicFIC.Item(aFormulaItem.FoodItemId).MaxQty))
 
@@ -348,7 +348,7 @@ Public Class frmFoodPrescriptionSelectFormula
     End Sub
 
     Private Sub LoadFoodDictionaryWithValidFoods()
-        Dim Category As String = Common.Enums.BaseFoodCategory.Formula
+        Dim Category As String = WIC.Common.Enums.BaseFoodCategory.Formula
 
         Dim dicValidFoods As New Dictionary(Of Integer, FoodItemCalculator2)
 
@@ -370,7 +370,7 @@ Public Class frmFoodPrescriptionSelectFormula
     Private Sub BindSelectFormulaItem()
         Dim fi As WIC.FoodInstruments.FormulaItem
         Dim imgs As New ImageList
-        Dim resMgr As New Common.ResourceManager()
+        Dim resMgr As New WIC.Common.ResourceManager()
 
         Try
 
@@ -422,7 +422,7 @@ Public Class frmFoodPrescriptionSelectFormula
     Private Sub CheckListBoxSelectedIfNeeded(ByVal LB As ListBox)
         ' Only the enabled list must have a selection. Its Tag names the list in the error.
         If LB.Enabled AndAlso LB.SelectedIndex < 0 Then
-            AddRuleForEditing(Common.ResourceManager.EditErrorMessagesTypeEnum.ReasonCodeRequaired, LB.Tag.ToString, "", "", "")
+            AddRuleForEditing(WIC.Common.ResourceManager.EditErrorMessagesTypeEnum.ReasonCodeRequaired, LB.Tag.ToString, "", "", "")
         End If
     End Sub
     Private Sub CheckListBoxItemForRequired(ByVal LB As ListBox, ByRef SRXRequired As Boolean)
@@ -496,7 +496,7 @@ Public Class frmFoodPrescriptionSelectFormula
                     Dim frmSrx As New frmFoodPrescriptionItemSpecRX(SPecRX, mCertEndDate, mCalcInput.targetDate)
                     Dim res As DialogResult = frmSrx.ShowDialog
 
-                    If res = Windows.Forms.DialogResult.OK Then
+                    If res = System.Windows.Forms.DialogResult.OK Then
                         mFoodItemID = selectFormula.ID
                         If selectFormula.Qty.HasValue Then
                             Me.Qty = selectFormula.Qty
@@ -536,9 +536,9 @@ Public Class frmFoodPrescriptionSelectFormula
         ' Status codes not listed here fall through, and the function returns the Boolean default,
         ' False.
         Select Case mCalcInput.WicStatusCodeAdjusted
-            Case Common.Enums.WicStatusCode.BreastFeeding, Common.Enums.WicStatusCode.NonBreastFeeding, Common.Enums.WicStatusCode.Pregnant, Common.Enums.WicStatusCode.Child
+            Case WIC.Common.Enums.WicStatusCode.BreastFeeding, WIC.Common.Enums.WicStatusCode.NonBreastFeeding, WIC.Common.Enums.WicStatusCode.Pregnant, WIC.Common.Enums.WicStatusCode.Child
                 Return True
-            Case Common.Enums.WicStatusCode.Infant
+            Case WIC.Common.Enums.WicStatusCode.Infant
                 If lstSpecial.Enabled AndAlso lstSpecial.SelectedIndex >= 0 Then
                     Return True
                 Else

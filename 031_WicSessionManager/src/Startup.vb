@@ -314,7 +314,7 @@ Public Class Startup
 
             modDBHelper.SetSpriritRunMode()
             'Lets log all the activites in the Wic log file
-            Logger.Write("At start of WicSessionManager")
+            WIC.Common.Logger.Write("At start of WicSessionManager")
 
             ' Enable Visual Styles Globally for the Application.
             Application.EnableVisualStyles()
@@ -350,7 +350,7 @@ Public Class Startup
                     Dim username As String
                     Dim password As String
 
-                    Logger.Write("WicSessionManager not yet running")
+                    WIC.Common.Logger.Write("WicSessionManager not yet running")
                     ConfigureRemoting()
 
                     If args(0).ToLower.StartsWith(SessionManagerClient.ToLower) Then
@@ -380,7 +380,7 @@ Public Class Startup
 
                     'Lets check if user has already logged before, check for current user value in Authentication manager
                     If authManager.CurrentUser Is Nothing Then
-                        Logger.Write("AuthenticationManager.CurrentUser Is Nothing")
+                        WIC.Common.Logger.Write("AuthenticationManager.CurrentUser Is Nothing")
                         Dim rules As New WIC.LocalCache.BusinessRules
                         Dim appManager As New ApplicationManager
 
@@ -395,7 +395,7 @@ Public Class Startup
                         'will call the correct server for user validation.
                         Dim settings As SessionSettings = WIC.Common.SessionSettings.Load()
 
-                        Logger.Write("Checking if GetIsLogonOnlyValidExternally()")
+                        WIC.Common.Logger.Write("Checking if GetIsLogonOnlyValidExternally()")
                         If WIC.LocalCache.BusinessRules.GetIsLogonOnlyValidExternally AndAlso settings.IsOnLine Then
                             Dim spiritPassword As String
                             Dim spiritUser As String
@@ -415,7 +415,7 @@ Public Class Startup
 
                         WIC.Common.Utilities.SetApplicationMode(args)
 
-                        Logger.Write("BusinessRules.TheStateUsesLocalMIMETOServers = " & _
+                        WIC.Common.Logger.Write("BusinessRules.TheStateUsesLocalMIMETOServers = " & _
                                  WIC.LocalCache.BusinessRules.TheStateUsesLocalMIMETOServers.ToString)
 
 
@@ -426,15 +426,15 @@ Public Class Startup
                             'Now check that we can connect to the local MIMETO server and get our
                             'offline information
                             Try
-                                Logger.Write("Getting connected to the Local MIMETO Server")
+                                WIC.Common.Logger.Write("Getting connected to the Local MIMETO Server")
 
                                 Dim systemDB As DBHelper = Nothing
                                 Dim localDBConnectionStatus As WIC.Common.Utilities.LocalDBConnectionStatus
                                 localDBConnectionStatus = WIC.Common.Utilities.GetConnectionToLocalDB(systemDB)
                                 If localDBConnectionStatus = WIC.Common.Utilities.LocalDBConnectionStatus.Success Then
-                                    Logger.Write("LocalDBConnectionStatus=Success")
+                                    WIC.Common.Logger.Write("LocalDBConnectionStatus=Success")
                                     Dim conn As SqlConnection = systemDB.DatabaseConnection
-                                    Logger.Write("Checking if there are any offline clinics on the Local MIMETO Server")
+                                    WIC.Common.Logger.Write("Checking if there are any offline clinics on the Local MIMETO Server")
                                     If Not conn Is Nothing _
                                         AndAlso conn.State = ConnectionState.Open _
                                         Then
@@ -454,22 +454,22 @@ Public Class Startup
                                     End If
                                 ElseIf localDBConnectionStatus = WIC.Common.Utilities.LocalDBConnectionStatus.NoServerName Then
                                     'The clinic does not have a local MIMETO server running
-                                    Logger.Write("LocalDBConnectionStatus=NoServerName")
+                                    WIC.Common.Logger.Write("LocalDBConnectionStatus=NoServerName")
                                     settings.IsOnLine = True
                                 Else
                                     'We could not connect to the local MIMETO server
-                                    Logger.Write("Could not connect to the Local MIMETO Server")
+                                    WIC.Common.Logger.Write("Could not connect to the Local MIMETO Server")
                                     Throw New Exception("Could not connect to the Local MIMETO Server")
                                 End If
                             Catch ex As Exception
-                                Logger.Write("Exception connecting to the Local MIMETO Server")
+                                WIC.Common.Logger.Write("Exception connecting to the Local MIMETO Server")
                                 settings.IsOnLine = True
                             End Try
                         Else
                             settings.IsOnLine = True
                         End If
 
-                        Logger.Write("Settings.IsOnLine = " & settings.IsOnLine.ToString)
+                        WIC.Common.Logger.Write("Settings.IsOnLine = " & settings.IsOnLine.ToString)
                         settings.Save()
 
                         Dim cancelLogin As Boolean = False
@@ -477,17 +477,17 @@ Public Class Startup
 
                         'PING TO SEE IF WE'RE ALREADY OFFLINE OR OTHERWISE
                         canReachWebServer = WIC.ServiceAgents.Instance.SystemServicesAgent().PingWebService
-                        Logger.Write("CanReachWebServer = " & canReachWebServer.ToString)
+                        WIC.Common.Logger.Write("CanReachWebServer = " & canReachWebServer.ToString)
 
                         If Not canReachWebServer _
                                     AndAlso WIC.LocalCache.BusinessRules.TheStateUsesLocalMIMETOServers _
                                     AndAlso WIC.Utilities.SystemManager.GetConnectionToLocalDB Is Nothing _
                                     Then
-                            Logger.Write("Connection to the state central server has been lost and the local MIMETO server is not available")
+                            WIC.Common.Logger.Write("Connection to the state central server has been lost and the local MIMETO server is not available")
                             MsgBox("Connection to the state central server has been lost and the local MIMETO server is not available." & vbCrLf _
                                 & "Please wait and try again later.", MsgBoxStyle.Information, "Login")
                             cancelLogin = True
-                            Logger.Write("Server is not available")
+                            WIC.Common.Logger.Write("Server is not available")
                             SendProgress(New ApplicationLoadProgress(7, 7, "Server is not available.  Logging out..."))
                             SendResponse(ApplicationLoadResult.Failed)
                         End If
@@ -513,7 +513,7 @@ Public Class Startup
                                 xmlTranslator.fromXML(xmlString, CType(secSettings, DRALENIA.BPDS.BusinessObjectCollection))
                                 xmlTranslator = Nothing
                             Catch e As Exception
-                                Logger.Write("Cannot hit the web server to get the security settings")
+                                WIC.Common.Logger.Write("Cannot hit the web server to get the security settings")
                             End Try
                         Else
                             Dim manager As New WIC.Security.SecurityManager
@@ -541,14 +541,14 @@ Public Class Startup
                         Do While ((numberOfLoginAttempts < failedAttempts) Or (failedAttempts < 1) _
                             Or (secSetting Is Nothing)) And Not isAuthenticated And Not cancelLogin
 
-                            Logger.Write("Prompting for sign on information")
+                            WIC.Common.Logger.Write("Prompting for sign on information")
                             SendProgress(New ApplicationLoadProgress(2, 7, "Prompting for sign on information..."))
                             Dim loginForm As New WIC.Windows.Security.frmLogin(args)
                             loginForm.NumberOfAttempts = numberOfLoginAttempts
                             loginForm.NumberOfAttemptsAllowed = failedAttempts
 
                             If loginForm.ShowDialog() = DialogResult.OK Then
-                                Logger.Write("Attempting to sign on")
+                                WIC.Common.Logger.Write("Attempting to sign on")
                                 SendProgress(New ApplicationLoadProgress(3, 7, "Attempting to sign on..."))
 
 
@@ -596,16 +596,16 @@ Public Class Startup
 
 
                                     If result.ResultType = LoginResultType.Success Then
-                                        Logger.Write("TheStateUsesLocalMIMETOServers:" & WIC.LocalCache.BusinessRules.TheStateUsesLocalMIMETOServers)
+                                        WIC.Common.Logger.Write("TheStateUsesLocalMIMETOServers:" & WIC.LocalCache.BusinessRules.TheStateUsesLocalMIMETOServers)
                                         If (appManager.IsNewDatabaseUpdateRequired) Then
-                                            Logger.Write("Starting ApplicationManager.ExecuteDatabaseUpdate")
+                                            WIC.Common.Logger.Write("Starting ApplicationManager.ExecuteDatabaseUpdate")
                                             appManager.ExecuteDatabaseUpdate()
                                         End If
 
 
                                         isAuthenticated = True
                                         numberOfLoginAttempts = 0
-                                        Logger.Write("Sign on attempt successful")
+                                        WIC.Common.Logger.Write("Sign on attempt successful")
                                         SendProgress(New ApplicationLoadProgress(4, 7, "Sign on attempt successful."))
                                         '***pw reset for expired, about to expire***
                                         Dim thisUserProfile As New WIC.Security.UserProfile
@@ -634,7 +634,7 @@ Public Class Startup
                                         End If
 
 
-                                        Logger.Write("BEGIN TESTING IF PASSWORD NEEDS RESET")
+                                        WIC.Common.Logger.Write("BEGIN TESTING IF PASSWORD NEEDS RESET")
 
 
                                         Dim oPasswordResetAtStartup As New PasswordResetAtStartup
@@ -663,7 +663,7 @@ Public Class Startup
                                                 End If
                                             End If
                                         End If
-                                        Logger.Write("oPasswordResetAtStartup.PasswordNeedsReset=" & oPasswordResetAtStartup.PasswordNeedsReset)
+                                        WIC.Common.Logger.Write("oPasswordResetAtStartup.PasswordNeedsReset=" & oPasswordResetAtStartup.PasswordNeedsReset)
 
 
                                         '***password reset call***
@@ -674,14 +674,14 @@ Public Class Startup
                                                 'If the user is forced to change the password,
                                                 'loop until the password is changed
                                                 While (True)
-                                                    Logger.Write("Running oPasswordChanger.ChangePassword_Click...")
+                                                    WIC.Common.Logger.Write("Running oPasswordChanger.ChangePassword_Click...")
                                                     oPasswordChanger.ChangePassword(Nothing)
                                                     If oPasswordChanger.LastDialogResult = DialogResult.OK Then
                                                         Exit Do
                                                     Else
                                                         If oPasswordResetAtStartup.LoopOnCancelButton Then
                                                             If oPasswordResetAtStartup.OnCancelMsgBox() = DialogResult.No Then
-                                                                Logger.Write("Throwing EX oPasswordResetAtStartup.ExceptionMessageOnCancel:" & oPasswordResetAtStartup.ExceptionMessageOnCancel)
+                                                                WIC.Common.Logger.Write("Throwing EX oPasswordResetAtStartup.ExceptionMessageOnCancel:" & oPasswordResetAtStartup.ExceptionMessageOnCancel)
                                                                 Throw New Exception(oPasswordResetAtStartup.ExceptionMessageOnCancel)
                                                             End If
                                                         Else
@@ -691,7 +691,7 @@ Public Class Startup
                                                 End While
                                             End If
                                         End If 'End IF oPasswordResetAtStartup.PasswordNeedsReset Then
-                                        Logger.Write("END TESTING IF PASSWORD NEEDS RESET")
+                                        WIC.Common.Logger.Write("END TESTING IF PASSWORD NEEDS RESET")
                                         loadResult = ApplicationLoadResult.Successful
 
                                     ElseIf result.ResultType = LoginResultType.ServerError Or _
@@ -729,7 +729,7 @@ Public Class Startup
                             Else
                                 ' User cancelled the login form
                                 cancelLogin = True
-                                Logger.Write("Sign on attempt cancelled")
+                                WIC.Common.Logger.Write("Sign on attempt cancelled")
                                 SendProgress(New ApplicationLoadProgress(7, 7, "Sign on attempt cancelled."))
                                 SendResponse(ApplicationLoadResult.Aborted)
                                 Application.Exit()
@@ -779,7 +779,7 @@ Public Class Startup
                         End If
                     End If
                 Catch ex As Exception
-                    Logger.Write("ERROR: " & ex.Message)
+                    WIC.Common.Logger.Write("ERROR: " & ex.Message)
                     Throw ex
                 End Try
             Else
@@ -789,10 +789,10 @@ Public Class Startup
             End If
 
             If isAuthenticated = True Then
-                Logger.Write("User is logged in")
+                WIC.Common.Logger.Write("User is logged in")
 
                 Dim settings As SessionSettings = SessionSettings.Load(True)
-                Logger.Write("Loaded Session Settings: Settings.EnableUpdates = " & settings.EnableUpdates.ToString)
+                WIC.Common.Logger.Write("Loaded Session Settings: Settings.EnableUpdates = " & settings.EnableUpdates.ToString)
 
                 If settings.EnableUpdates Then
                     'Check to make sure the application is fully installed and has no remaining updates to be 
@@ -800,7 +800,7 @@ Public Class Startup
                     Dim Proceed As Boolean
                     Proceed = True
                     Try
-                        Logger.Write("Before calling AreClinicsOnline ")
+                        WIC.Common.Logger.Write("Before calling AreClinicsOnline ")
                         Dim sysService As New WIC.ServiceAgents.SystemServices.SystemService()
                         Dim areClinicsOnlineString As String
 
@@ -812,17 +812,17 @@ Public Class Startup
                         sysService.Credentials = WIC.Security.CredentialProvider.GetCredentials(authManager.CurrentUser)
                         areClinicsOnlineString = sysService.AreClinicsOnline("00", "00")
 
-                        Logger.Write("Checking for software updates")
+                        WIC.Common.Logger.Write("Checking for software updates")
 
                     Catch ex As Exception
-                        Logger.Write("Exception occured in AreClinicsOnline " & ex.Message.ToString)
+                        WIC.Common.Logger.Write("Exception occured in AreClinicsOnline " & ex.Message.ToString)
                         Proceed = False
                     End Try
-                    Logger.Write("Proceed = " & Proceed.ToString)
+                    WIC.Common.Logger.Write("Proceed = " & Proceed.ToString)
 
                     If Proceed = True Then
                         'Check to see if the updates have been downloaded but not installed
-                        Logger.Write("Checking for software updates")
+                        WIC.Common.Logger.Write("Checking for software updates")
                         SendProgress(New ApplicationLoadProgress(4, 7, "Checking for software updates..."))
                         Dim updatesForm As New frmUpdateSoftware
                         'Set the restart path and any command line arguments
@@ -843,7 +843,7 @@ Public Class Startup
 
                         updatesForm.auUpdater.ApplicationArea = "Infrastructure"
                         updatesForm.ShowDialog()
-                        Logger.Write("Updates to software completed")
+                        WIC.Common.Logger.Write("Updates to software completed")
                         SendProgress(New ApplicationLoadProgress(7, 7, "Updates to software completed."))
                         If updatesForm.RestartPending Then
                             MessageBox.Show("Application updates have been downloaded. The application will now restart.", "Updates Pending", MessageBoxButtons.OK)
@@ -855,11 +855,11 @@ Public Class Startup
                     End If
                 End If
 
-                Logger.Write("Checking for reference data updates")
+                WIC.Common.Logger.Write("Checking for reference data updates")
                 SendProgress(New ApplicationLoadProgress(5, 7, "Checking for reference data updates..."))
                 Dim refDataUpdates As New frmUpdateRefData(False)
                 refDataUpdates.ShowDialog()
-                Logger.Write("Updates to reference data completed")
+                WIC.Common.Logger.Write("Updates to reference data completed")
                 SendProgress(New ApplicationLoadProgress(6, 7, "Updates to reference data completed."))
                 SendResponse(ApplicationLoadResult.Successful)
 
@@ -870,7 +870,7 @@ Public Class Startup
             End If
             authManager = Nothing
         Catch sqlEx As SqlException
-            Logger.Write("SQL ERROR: " & sqlEx.Message)
+            WIC.Common.Logger.Write("SQL ERROR: " & sqlEx.Message)
             If sqlEx.Message.ToUpper.Contains("TIMEOUT") Then
                 WindowsFormUtilities.HandleSQLException(sqlEx, "Login")
             Else
@@ -879,7 +879,7 @@ Public Class Startup
             SendResponse(ApplicationLoadResult.Failed)
             Global.System.Windows.Forms.Application.Exit()
         Catch webEx As System.Net.WebException
-            Logger.Write("Web ERROR: " & webEx.Message)
+            WIC.Common.Logger.Write("Web ERROR: " & webEx.Message)
             If webEx.Message.ToString.IndexOf("404") >= 0 Or webEx.Message.ToString.IndexOf("503") >= 0 Then
                 WindowsFormUtilities.HandleWebException(webEx, "Login")
             Else
@@ -888,12 +888,12 @@ Public Class Startup
             SendResponse(ApplicationLoadResult.Failed)
             Global.System.Windows.Forms.Application.Exit()
         Catch ex As Exception
-            Logger.Write("General ERROR: " & ex.Message)
+            WIC.Common.Logger.Write("General ERROR: " & ex.Message)
             WIC.Common.Utilities.HandleStartupException(ex, "Login")
             SendResponse(ApplicationLoadResult.Failed)
             Global.System.Windows.Forms.Application.Exit()
         End Try
-        Logger.Write("Done with WicSessionManager/Startup.vb")
+        WIC.Common.Logger.Write("Done with WicSessionManager/Startup.vb")
     End Sub
 #End Region
 End Class

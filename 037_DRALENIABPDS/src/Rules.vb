@@ -19,7 +19,10 @@ Public Class Rules
         MyBase.Add(r)
     End Sub
 
-    Public Sub Add(ByVal level As Rule.LevelTypeEnum, ByVal message As String, Optional ByVal errorCode As String = "", Optional ByVal propertyName As String = "")
+    ''' <summary>
+    ''' A broken rule from its parts; callers that leave the level out add an error.
+    ''' </summary>
+    Public Sub Add(Optional ByVal level As Rule.LevelTypeEnum = Rule.LevelTypeEnum.ltError, Optional ByVal message As String = "", Optional ByVal errorCode As String = "", Optional ByVal propertyName As String = "")
         Add(New Rule(level, message, errorCode, propertyName))
     End Sub
 

@@ -7,12 +7,15 @@ Public Class BenefitsIssuanceSet
 #Region "Properties"
 
     ''' <summary>
-    ''' Typed read-only indexer returning BenefitsIssuance entries; CType throws on any other type.
+    ''' Typed indexer of BenefitsIssuance entries; CType throws on any other type.
     ''' </summary>
-    Default Public Shadows ReadOnly Property Item(ByVal index As Integer) As BenefitsIssuance
+    Default Public Shadows Property Item(ByVal index As Integer) As BenefitsIssuance
         Get
             Return CType(MyBase.Item(index), BenefitsIssuance)
         End Get
+        Set(ByVal Value As BenefitsIssuance)
+            MyBase.Item(index) = Value
+        End Set
     End Property
 
 #End Region

@@ -6,7 +6,7 @@ Public Class DirectShippedItems
 	''' <summary>
 	''' Hides the base indexer so callers get a DirectShippedItem without casting.
 	''' </summary>
-	Public Shadows ReadOnly Property Item(ByVal index As Int32) As DirectShippedItem
+	Default Public Shadows ReadOnly Property Item(ByVal index As Int32) As DirectShippedItem
 		Get
 			Return DirectCast(MyBase.Item(index), DirectShippedItem)
 		End Get

@@ -8,4 +8,6 @@ Public Enum FIDispositionSearchByTypeEnum As Integer
     StateWicId
     VendorId
     PAN
+    SerialNumber = CheckNumber
+    WicId = StateWicId
 End Enum

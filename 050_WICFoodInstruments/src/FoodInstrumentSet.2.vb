@@ -16,7 +16,7 @@ Public Class FoodInstrumentSetListItems
         Dim EndDate As Date
     End Structure
 
-    Public Overloads ReadOnly Property Item(ByVal index As Integer) As FoodInstrumentSetListItem
+    Default Public Overloads ReadOnly Property Item(ByVal index As Integer) As FoodInstrumentSetListItem
         Get
             Return CType(MyBase.Item(index), FoodInstrumentSetListItem)
         End Get
@@ -409,7 +409,7 @@ End Class
 Public Class FoodInstrumentSets
     Inherits BusinessObjectCollection
 
-    Public Overloads ReadOnly Property Item(ByVal index As Integer) As FoodInstrumentSet
+    Default Public Overloads ReadOnly Property Item(ByVal index As Integer) As FoodInstrumentSet
         Get
             Return CType(MyBase.Item(index), FoodInstrumentSet)
         End Get

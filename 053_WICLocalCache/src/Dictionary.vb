@@ -497,6 +497,17 @@ Public Class Dictionary
         MonthName = dcMONTH
         ApptMonth = dcMONTH
         Language = dcLanguage
+        Gender = dcGender
+        FoodInstrumentFrequency = dcIssuanceFrequency
+        FormulaProvider = dcFormulaSource
+        Formulation = dcFormulationBase
+        OVERRIDE_REASONS = dcEditCheckReasons
+        EBTOverrideReasonEditReissue = dcEditCheckReasons
+        ReasonCodes = dcSpecialRxReason
+        SpecReason = dcSpecialRxReason
+        SpecialFoodPrescriptionReasons = dcSpecialRxReason
+        VoidBenefit = dcVoidReason
+        VoidReasons = dcVoidReason
     End Enum
 
     Private Shared m_ReferenceDictionary As DataView

@@ -156,6 +156,13 @@ Public Class LocalReferenceData
         GettingData = 5
         LoadingData = 6
         WritingFiles = 7
+        DownloadingFiles = LoadingSessionSettings
+        FilesDownloaded = VerifyingFolder
+        SensitiveSettingsRemoved = RemovingSensitiveFiles
+        RecreatingDatabase = GettingData
+        Complete = Done
+        Updated = Miscellaneous
+        NoUpdatesNeeded = Miscellaneous
     End Enum
 
     ''' <summary>
@@ -292,6 +299,10 @@ Public Class LocalReferenceData
         clsServiceSite = ServiceSite
         Counties = County
         CountyCache = County
+        FoodPackageItems = FoodPackageItem
+        ItemPurchaseSizes = ItemPurchaseSize
+        lkpItemPurchaseSize = ItemPurchaseSize
+        RiskFactorReferences = RiskfactorReference
     End Enum
 
     Private mDataPath As String

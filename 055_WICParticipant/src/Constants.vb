@@ -20,4 +20,13 @@ Public NotInheritable Class Constants
         Public Const Nutritionally_At_risk As String = "4"
     End Class
 
+    ''' <summary>
+    ''' Benefit category codes, as the transaction type of the pending food instrument item details
+    ''' (EbtPending_FoodInstrumentItemDetail.TransactionTypeId) that a pending void keeps.
+    ''' </summary>
+    Public NotInheritable Class BenefitCategoryCodes
+        ''' <summary>The food benefit items a void sends, transaction type 3.</summary>
+        Public Const Food As String = "3"
+    End Class
+
 End Class

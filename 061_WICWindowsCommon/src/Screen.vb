@@ -48,15 +48,23 @@ Public Class Screen
         ButtonNext = 1
         ButtonOk = 2
         ButtonCancel = 3
+        [Next] = ButtonNext
+        Previous = ButtonPrevious
+        SignatureOK = ButtonOk
+        SignatureCancel = ButtonCancel
     End Enum
     Public Enum NavigationStyleTypeEnum As Integer
         NavNone = 0
         NavNext = 1
         NavPrevNext = 2
+        None = NavNone
+        [Next] = NavNext
+        Next_Previous = NavPrevNext
     End Enum
     Public Enum ScreenTypeEnum As Integer
         Text = 0
         Signature = 1
+        SignaturePrompt = Signature
     End Enum
     Public Property ScreenType() As ScreenTypeEnum
         Get

@@ -80,6 +80,7 @@ Module Program
                         If System.IO.File.Exists(schema) Then
                             Dim eng As New Engine(conn, name)
                             eng.RunSchema(System.IO.File.ReadAllText(schema))
+                            If System.IO.File.Exists(Path.Combine(DbFolder, "referencedata.sql")) Then eng.RunSchema(System.IO.File.ReadAllText(Path.Combine(DbFolder, "referencedata.sql")))
                         End If
                     End Using
                 Catch

@@ -1,12 +1,11 @@
 Imports WIC.Participant
 
-''' <summary>The stand-in as a clinic's local database holding the state's business rules.</summary>
+''' <summary>The stand-in as a clinic's local database holding the state's business rules (db/referencedata.sql has UseLocalMIMETOServer).</summary>
 Public Class StateRulesServer
     Inherits StandInServer
 
     Public Sub New()
         Dim helper = NewHelper()
-        helper.ExecuteNonQuery("INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UseLocalMIMETOServer', 'Y', 'Clinics use local servers')")
         helper.ExecuteNonQuery("INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CERTTOMONTHEND', 'Y', 'Certifications run to the end of the month')")
         helper.ExecuteNonQuery("INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('ENDCERTBEFOREWEEKEND', 'Y', 'Certifications end before a weekend')")
     End Sub

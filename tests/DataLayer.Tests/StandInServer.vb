@@ -18,6 +18,7 @@ Public Class StandInServer
         Dim info As New ProcessStartInfo("mono", """" & Path.Combine(binFolder, "SqlServerStandIn.exe") & """ -port 0 -data """ & mDataFolder & """")
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
+        info.RedirectStandardError = True
         mProcess = Process.Start(info)
         Dim firstLine As String = mProcess.StandardOutput.ReadLine()
         Port = Integer.Parse(System.Text.RegularExpressions.Regex.Match(firstLine, "127\.0\.0\.1,(\d+)").Groups(1).Value)

@@ -268,6 +268,15 @@ Public Class Translator
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Reads the response into obj, for callers that do not need its id and timespan.
+    ''' </summary>
+    Public Sub ReadXMLResponse(ByVal xml As String, ByRef obj As Object)
+        Dim transid As String = ""
+        Dim ts As String = ""
+        ReadXMLResponse(xml, obj, transid, ts)
+    End Sub
+
     Public Sub WriteXMLResponse(ByVal xmlPayload As String, ByRef xml As String, Optional ByVal transid As String = "", Optional ByVal ts As String = "")
         Logger.Write("WXR start")
         Dim doc As New XmlDocument()

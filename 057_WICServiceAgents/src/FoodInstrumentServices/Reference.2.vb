@@ -126,6 +126,10 @@ Namespace FoodInstrumentServices
         
         '''<remarks/>
         PAN
+        
+        SerialNumber = CheckNumber
+        
+        WicId = StateWicId
     End Enum
     
     '''<remarks/>

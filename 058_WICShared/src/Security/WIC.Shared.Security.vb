@@ -21,5 +21,8 @@ Namespace Security
         WebSiteUnavailable = 6
         InvalidUserID = 7
         SQLAccessDenied = 8
+        InvalidUserNameOrPassword = InvalidPassword
+        ServerError = SQLAccessDenied
+        TimeoutException = WebSiteUnavailable
     End Enum
 End Namespace

@@ -24,5 +24,8 @@ Namespace Settings
         Local = Document
         StandardPrinter = Document
         ptClassEnrollmentReport = Document
+        CheckFoodInstrumentPrinter = Check
+        BenefitPrinting = Check
+        Label = Document
     End Enum
 End Namespace

@@ -16,6 +16,10 @@ Public Class AddressLabelSettings
         ImageWriter = Avery4013
         Label5160 = Avery5160
         Label5163 = Avery5163
+        _4013 = Avery4013
+        LabelImageWriter = Avery4013
+        _5160 = Avery5160
+        _5163 = Avery5163
     End Enum
 
     'Returns the maximum label count per sheet for a label type 

@@ -228,6 +228,9 @@ Public Enum ModeEnum
     CustodyChange
     Reprint = LostStolen
     PriorityChange = CustodyChange
+    Insert = [Void]
+    Delete = LostStolen
+    Modify = CustodyChange
 End Enum
 
 ''' <summary>
@@ -240,6 +243,10 @@ Public Enum BenefitsRePrintReasonEnum
     brprCustodyChange = 3
     brprReplaced
     LostStolenDamaged = brprLostStolen
+    Void_Reprint_PleaseVoidAndReprint = brprVoided
+    Lost_Stolen_MarkedLostStolen = brprLostStolen
+    Rewrite_CustodianChange_CorrectError = brprCustodyChange
+    Replace = brprReplaced
 End Enum
 
 ''' <summary>

@@ -38,6 +38,13 @@ Public Class HelpIntegration
         Banking = FinancialManagement
         BPDSFISvc = FinancialManagement
         WICTOOLS = ScheduleJobAdministration
+        WinWIC = ParticipantList
+        WICHealthOffice = ParticipantList
+        DTHelp = ParticipantList
+        BreastfeedingManagerCore = ParticipantList
+        Windows = ParticipantList
+        WicManager = ParticipantList
+        Offline = VendorList
     End Enum
 
     ''' <summary>
@@ -67,6 +74,16 @@ Public Class HelpIntegration
         FINANCIAL_MGMT = Any
         memStandardMode = Any
         Desktop = Clinic
+        ComplianceBuy = Any
+        WIC = Clinic
+        IntegratedReleaseXP = Clinic
+        ClinicAndHealthOfice = CAS
+        WICReporting = CAS
+        RegularReleaseXP = CAS
+        DSNSAAdmin = State
+        HealthOffice = State
+        BDReporting = State
+        RegularRelease = State
     End Enum
 
 #End Region

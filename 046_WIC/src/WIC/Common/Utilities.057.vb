@@ -13,6 +13,42 @@ Namespace WIC.Common
             DTError = 2
             UnknownError = 3
             ProcedureError = 4
+            eBTSuccess = Success
+            BPSSuccess = Success
+            ASSIGNED = Success
+            Accepted = Success
+            Accepted_Day_Old = Success
+            AllOK = Success
+            Successful = Success
+            Succeeded = Success
+            BenefitsReceived = Success
+            _Success = Success
+            NoError = Success
+            IssueEBT = Success
+            SendEBTMessageExternalCardIssuanceChanged = Success
+            CommError = CommunicationError
+            NotConnected = CommunicationError
+            NoReply = CommunicationError
+            UNSPECIFIED_ERROR_CONDITION = CommunicationError
+            EbtPending = CommunicationError
+            BenefitErrorReceived = CommunicationError
+            EstablishBenefitsNoFollowupTraining = CommunicationError
+            DataError = DTError
+            Rejected = DTError
+            BENEFIT_ISSUANCE_FAILED = DTError
+            EbtAbort = DTError
+            eBTItemsNotReceived = DTError
+            Accepted_Pending_Void = DTError
+            Failure_Bad_Data = DTError
+            DtErrorReceived = DTError
+            DatabaseError = DTError
+            CommerceCardSendDataFailure = DTError
+            QUALATIADataError = DTError
+            GeneralError = UnknownError
+            OtherError = UnknownError
+            CommerceCardSendSuccess = 5
+            RequiresNoOtherAction = 6
+            ReturnCode = 7
         End Enum
 
         ''' <summary>

@@ -23,6 +23,17 @@ Namespace WIC.Common
             LocalAgency = CAS
             ScreeningOffice = State
             Normal = Clinic
+            ClinicOnly = Clinic
+            WIC = Clinic
+            IntegratedReleaseXP = Clinic
+            Office = CAS
+            ClinicAndHOS = CAS
+            WICReporting = CAS
+            RegularReleaseXP = CAS
+            WICOffice = State
+            HOSOnly = State
+            BDReporting = State
+            NormalRelease = State
         End Enum
 
         Public Enum LocalDBConnectionStatus

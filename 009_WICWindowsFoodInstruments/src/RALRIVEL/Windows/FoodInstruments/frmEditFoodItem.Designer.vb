@@ -1,5 +1,5 @@
 Imports WIC.Windows.FoodInstruments
-Namespace Global.RALRIVEL.Windows.FoodInstruments
+Namespace Global.WIC.Windows.FoodInstruments
 Partial Class frmEditFoodItem
 #Region " Windows Form Designer generated code "
 
@@ -14,7 +14,7 @@ Partial Class frmEditFoodItem
     Friend WithEvents lblSpecialStart As System.Windows.Forms.Label
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnOK As System.Windows.Forms.Button
-    Friend WithEvents grpSpecialPrescription As RALRIVEL.Windows.Common.GroupBox
+    Friend WithEvents grpSpecialPrescription As WIC.Windows.Common.GroupBox
     Friend WithEvents lblItemQuantity As System.Windows.Forms.Label
     Friend WithEvents lblSpecialEndDate As System.Windows.Forms.Label
     Friend WithEvents lblSpecialStartDate As System.Windows.Forms.Label
@@ -48,7 +48,7 @@ Partial Class frmEditFoodItem
         Me.lblItemDescriptionVal = New System.Windows.Forms.Label()
         Me.lblSpecialEndDate = New System.Windows.Forms.Label()
         Me.lblSpecialStartDate = New System.Windows.Forms.Label()
-        Me.grpSpecialPrescription = New RALRIVEL.Windows.Common.GroupBox(Me.components)
+        Me.grpSpecialPrescription = New WIC.Windows.Common.GroupBox(Me.components)
         Me.uccEndDate = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo()
         Me.uccStartDate = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo()
         Me.nupQuantity = New System.Windows.Forms.NumericUpDown()

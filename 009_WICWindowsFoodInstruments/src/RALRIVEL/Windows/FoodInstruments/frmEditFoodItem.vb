@@ -1,13 +1,13 @@
 Imports WIC.Windows.FoodInstruments
-Imports RALRIVEL.FoodInstruments
-Imports RALRIVEL.Common
-Imports RALRIVEL.Utilities
+Imports WIC.FoodInstruments
+Imports WIC.Common
+Imports WIC.Utilities
 Imports System.ComponentModel
 Imports System.Data.SqlTypes
 Imports DRALENIA.BPDS
-Imports RALRIVEL.Windows.Common
+Imports WIC.Windows.Common
 
-Namespace Global.RALRIVEL.Windows.FoodInstruments
+Namespace Global.WIC.Windows.FoodInstruments
 ''' <summary>
 ''' This is the modal editor for one FoodPrescriptionItem. The caller sets FoodPrescriptionItem and
 ''' the quantity limits before showing it, then reads the updated item back after an OK result.
@@ -40,7 +40,7 @@ Public Class frmEditFoodItem
     Private mMinimumValue As Integer
     Private mIncrementValue As Integer
     Private mBrokenRules As New Rules
-    Private mResourceManager As New RALRIVEL.Common.ResourceManager
+    Private mResourceManager As New WIC.Common.ResourceManager
     Private mBreastfeedingAmount As String
     Private mFoodInfo As New FoodInfo
 #End Region

@@ -12,5 +12,10 @@ Public Enum SelectionMode
     FullRow = SingleSelect
     Cell = SingleSelect
     InvisibleMultiSelect = MultiSelect
+    RowSelect = SingleSelect
+    FullRowSelect = SingleSelect
+    [Select] = SingleSelect
+    Multi = MultiSelect
+    None = NoSelect
 End Enum
 End Namespace

@@ -1,0 +1,66 @@
+-- db/referencedata.sql: the reference data a clinic workstation needs to start and log in, offline against its local
+-- (MIMETO) database. The SQL Server stand-in runs it after schema.sql when it makes a database.
+-- A state office (agency 000) and one clinic (agency 010, clinic 011), one user at both, one role with the
+-- clinic, CAS and state office application permissions, the security settings and the state business rules the
+-- start reads. The user "clinic1" logs in with the password "Clinic123!" (stored encrypted as
+-- WIC.Shared.Security.ApplicationManager.Encrypt gives it).
+
+-- The state and its agencies, clinics and locations.
+INSERT INTO STATEPROFILE (STATECD, NAME, STATELOCATION, STATEAGENCYNAME) VALUES ('ZZ', 'Test State', 'Capital City', 'State WIC Office');
+
+INSERT INTO AGENCY (AGENCYID, NAME, ADDRESS, CITY, ZIPCODE, TELEPHONE, STATEWIDE, HIDDENAGENCY, STATECD) VALUES ('000', 'State Office', '1 State Street', 'Capital City', '99001', '5550100', 'Y', 'N', 'ZZ');
+INSERT INTO AGENCY (AGENCYID, NAME, ADDRESS, CITY, ZIPCODE, TELEPHONE, STATEWIDE, HIDDENAGENCY, STATECD) VALUES ('010', 'Central Agency', '10 Main Street', 'Capital City', '99002', '5550110', 'N', 'N', 'ZZ');
+
+INSERT INTO SERVICESITE (AGENCYID, SERVICESITEID, SERVICESITENAME, ADDRESS, CITY, STATECD, ZIPCODE, TELEPHONE, CHECKEDOUT, CHECKOUTSTATUS, DEFAULTLANGUAGE, FOODDELIVERYSYSTEMCHECK, FOODDELIVERYSYSTEMVOUCHER, FOODDELIVERYSYSTEMDIRECTDIST, FOODDELIVERYSYSTEMEBT) VALUES ('000', '000', 'State Office', '1 State Street', 'Capital City', 'ZZ', '99001', '5550100', 'N', 'N', 'E', 'N', 'N', 'N', 'N');
+INSERT INTO SERVICESITE (AGENCYID, SERVICESITEID, SERVICESITENAME, ADDRESS, CITY, STATECD, ZIPCODE, TELEPHONE, CHECKEDOUT, CHECKOUTSTATUS, DEFAULTLANGUAGE, FOODDELIVERYSYSTEMCHECK, FOODDELIVERYSYSTEMVOUCHER, FOODDELIVERYSYSTEMDIRECTDIST, FOODDELIVERYSYSTEMEBT) VALUES ('010', '011', 'Central Clinic', '12 Main Street', 'Capital City', 'ZZ', '99002', '5550111', 'N', 'N', 'E', 'Y', 'N', 'N', 'N');
+
+INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (1, '000', '000');
+INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (2, '011', '010');
+
+INSERT INTO V_ALLLOCATIONS (LocationID, ServiceSiteID, AgencyID, AgencyName, ClinicName, LocationName, LocationIsClinic) VALUES (1, '000', '000', 'State Office', 'State Office', 'State Office', 'N');
+INSERT INTO V_ALLLOCATIONS (LocationID, ServiceSiteID, AgencyID, AgencyName, ClinicName, LocationName, LocationIsClinic) VALUES (2, '011', '010', 'Central Agency', 'Central Clinic', 'Central Agency - Central Clinic', 'Y');
+
+-- The clinic works offline on its local server.
+INSERT INTO OfflineClinicFlag (AgencyID, ServiceSiteID, IsOffline) VALUES ('010', '011', '1');
+
+-- Access levels, the application features, their permissions and one role holding them.
+INSERT INTO ACCESSLEVEL (ACCESSLEVELID, DESCRIPTION) VALUES (1, 'None');
+INSERT INTO ACCESSLEVEL (ACCESSLEVELID, DESCRIPTION) VALUES (2, 'View');
+INSERT INTO ACCESSLEVEL (ACCESSLEVELID, DESCRIPTION) VALUES (3, 'Add');
+INSERT INTO ACCESSLEVEL (ACCESSLEVELID, DESCRIPTION) VALUES (4, 'Full');
+
+INSERT INTO FEATURE (FEATUREID, DESCRIPTION, FEATUREGROUP) VALUES (149, 'Clinic Application', 'Clinic');
+INSERT INTO FEATURE (FEATUREID, DESCRIPTION, FEATUREGROUP) VALUES (300, 'State Office Application', 'State Office');
+INSERT INTO FEATURE (FEATUREID, DESCRIPTION, FEATUREGROUP) VALUES (744, 'Central Administration Site Application', 'CAS');
+
+INSERT INTO PERMISSION (PERMISSIONID, ACCESSLEVELID, FEATUREID) VALUES (1, 4, 149);
+INSERT INTO PERMISSION (PERMISSIONID, ACCESSLEVELID, FEATUREID) VALUES (2, 4, 300);
+INSERT INTO PERMISSION (PERMISSIONID, ACCESSLEVELID, FEATUREID) VALUES (3, 4, 744);
+
+INSERT INTO Role (RoleID, RoleName, DESCRIPTION) VALUES (1, 'Clinic Administrator', 'Runs the clinic, CAS and state office applications');
+
+INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (1, 1);
+INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (2, 1);
+INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (3, 1);
+
+-- The user, with the role at the clinic and at the state office.
+INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('clinic1', 'NIWKYCedHPpj4WC8fRE+UA==', 'Clara', 'Clinic', 'C', '2099-12-31', 'N', 'C', '2024-01-01', 'N', 'N', 'N', 'N');
+
+INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 1, 'clinic1');
+INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (1, 1, 'clinic1');
+
+INSERT INTO V_STAFFINGASSIGNMENTS (USERID, LOCATIONID, CLINICNAME, ROLEID, ROLENAME) VALUES ('clinic1', 2, 'Central Clinic', 1, 'Clinic Administrator');
+
+-- Password, lockout and session rules.
+INSERT INTO SecuritySettings (SecuritySettingsID, PwdMinimumLength, PwdExpiresAfterDays, PwdCannotReuseLast, PwdFormatUpper, PwdFormatLower, PwdFormatNumeric, PwdFormatSpecialCharacters, PwdDictionaryCheck, PwdDefaultType, PwdResetValue, LockoutAfterAttempts, LockoutMinutes, UserSessionTimeoutMinutes) VALUES (1, 8, 90, 5, 'Y', 'Y', 'Y', 'N', 'N', 'G', 'Reset2024!', 3, 15, 30);
+
+-- The reference tables a workstation copies into its local reference data (LocalData) at login.
+INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('StateBusinessRules', '2024-01-01');
+INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('Agency', '2024-01-01');
+INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('ServiceSite', '2024-01-01');
+
+-- The state business rules the start reads.
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UseLocalMIMETOServer', 'Y', 'Clinics work on local (MIMETO) servers');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('LogonOnlyValidExternally', 'N', 'Users log on here, not only on the external site');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UserIdMinLength', '6', 'Shortest user id');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UserIdMaxLength', '10', 'Longest user id');

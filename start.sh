@@ -1,0 +1,34 @@
+#!/usr/bin/env bash
+# Starts a clinic workstation: the SQL Server stand-in, then WicApploader, which starts WicSessionManager (the
+# login, then the tray) and the requested program, offline against the stand-in's database.
+# Usage: ./start.sh [program.exe]   (default ParticipantList.exe, the clinic program)
+set -euo pipefail
+cd "$(dirname "$0")"
+
+need=()
+command -v mono >/dev/null 2>&1 || need+=(mono-complete)
+command -v xvfb-run >/dev/null 2>&1 || need+=(xvfb)
+if [ ${#need[@]} -gt 0 ]; then
+    apt-get update -qq
+    DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
+fi
+[ -f bin/WicApploader.exe ] && [ -f bin/WicSessionManager.exe ] || dotnet build WIC.slnx -nologo -v:q -clp:ErrorsOnly
+
+# The workstation's settings, as shipped: offline, the local database on the stand-in.
+cp config/SessionSettings.xml config/LocalDB bin/
+mkdir -p bin/LocalData
+export MONO_IOMAP=all
+cd bin
+
+mono SqlServerStandIn.exe > SqlServerStandIn.log 2>&1 &
+server=$!
+trap 'kill $server 2>/dev/null' EXIT
+for _ in $(seq 50); do grep -q listening SqlServerStandIn.log && break; sleep 0.2; done
+
+# WicApploader ends once it has started the program; the session manager stays in the tray until log-off.
+run="mono WicApploader.exe ${1:-ParticipantList.exe} clinic; while pgrep -f '[W]icSessionManager[.]exe' >/dev/null; do sleep 1; done"
+if [ -n "${DISPLAY:-}" ]; then
+    bash -c "$run"
+else
+    xvfb-run -a -s "-screen 0 1280x1024x24" bash -c "$run"
+fi
