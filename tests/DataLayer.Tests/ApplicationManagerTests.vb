@@ -11,9 +11,9 @@ Public Class ApplicationManagerTests
         mServer.UseAsLocalDatabase()
     End Sub
 
-    Private Sub AddUser(userId As String, inactiveDate As Date)
+    Private Sub AddUser(userId As String, inactiveDate As Date, Optional passwordSetDaysAgo As Integer = 0)
         Dim password As String = New ApplicationManager().Encrypt("Secret123")
-        mServer.NewHelper().ExecuteNonQuery(String.Format("INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, ACTIVE, INACTIVEDATE, PASSWORDSETDATE) VALUES ('{0}', '{1}', 'Ann', 'Lee', 'N', '{2:MM/dd/yyyy}', '{3:MM/dd/yyyy}')", userId, password, inactiveDate, Today))
+        mServer.NewHelper().ExecuteNonQuery(String.Format("INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, ACTIVE, INACTIVEDATE, PASSWORDSETDATE) VALUES ('{0}', '{1}', 'Ann', 'Lee', 'N', '{2:MM/dd/yyyy}', '{3:MM/dd/yyyy}')", userId, password, inactiveDate, Today.AddDays(-passwordSetDaysAgo)))
     End Sub
 
     <Fact>
@@ -25,6 +25,14 @@ Public Class ApplicationManagerTests
         Assert.Equal("clerk1", New AuthenticationManager().CurrentUser.UserId)
         Assert.Equal(LoginResultType.InvalidPassword, ApplicationManager.LoginAutomatically("clerk1", "secret123").ResultType)
         Assert.Equal(LoginResultType.InactiveUserID, ApplicationManager.LoginAutomatically("clerk2", "wrong").ResultType)
+    End Sub
+
+    <Fact>
+    Public Sub APasswordMustBeChangedTheGivenNumberOfDaysAfterItWasSet()
+        AddUser("clerk3", Today.AddYears(1), passwordSetDaysAgo:=10)
+        ApplicationManager.LoginAutomatically("clerk3", "Secret123")
+
+        Assert.Equal(80, New ApplicationManager().DaysUntilUserMustChangePassword("clerk3", 90))
     End Sub
 
 End Class
