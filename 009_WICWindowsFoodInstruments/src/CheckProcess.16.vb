@@ -64,6 +64,7 @@ Partial Public Class CheckProcess
         EBT
         ' Dairy-only issuance: check quantities keep their column position (see CheckDocument).
         eDairy
+        PreviousEbtCards = EBT
     End Enum
 
 #End Region

@@ -18,6 +18,7 @@ Public Class frmEBTIssuancetoVoid
         Void
         LostStolen
         CustodyChange
+        FoodAdjWiz = Void
     End Enum
 #End Region
 #Region "Properties"

@@ -16,6 +16,7 @@ Partial Class frmReportDialogWithGranteeAgencyClinic
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
+    Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -44,6 +45,7 @@ Partial Class frmReportDialogWithGranteeAgencyClinic
         Me.CtlReportDestination1 = New WIC.Windows.Common.ctlReportDestinationWithExcel
         CType(Me.nudYear, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.grpReportBy.SuspendLayout()
+        Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
         Me.SuspendLayout()
         '
         'lblYear

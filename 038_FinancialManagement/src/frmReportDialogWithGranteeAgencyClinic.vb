@@ -559,7 +559,7 @@ Public Class frmReportDialogWithGranteeAgencyClinic
             Else
                 mReportCCYM = SelectedYear.ToString + "0" + SelectedMonth.ToString
             End If
-            mFederalStartCCYM = Utilities.DetermineFedStartCCYYMM(msFedStartDate, mReportCCYM)
+            mFederalStartCCYM = WIC.Common.Utilities.DetermineFedStartCCYYMM(msFedStartDate, mReportCCYM)
             mProcessControlCurrentCCYM = Year(mProcssControlCurrentDate).ToString + Month(mProcssControlCurrentDate).ToString
             If radClinic.Checked Then
 
@@ -632,7 +632,7 @@ Public Class frmReportDialogWithGranteeAgencyClinic
         Try
             Dim result As New WIC.Utilities.GranteeClinics
             Dim xml As String = String.Empty
-            xml = ServiceInstance.SystemServices.GetAllGranteeClinics()
+            xml = WIC.ServiceAgents.ServiceInstance.SystemServices.GetAllGranteeClinics()
             xmlTranslator = New Translator
             xmlTranslator.fromXML(xml, result)
 
@@ -729,7 +729,7 @@ Public Class frmReportDialogWithGranteeAgencyClinic
             radClinic.Checked = True
             Dim processcontrol As New WIC.Utilities.ProcessControl
             Dim xmlTranslator As New Translator
-            xmlTranslator.fromXML(ServiceInstance.SystemServices.GetProcessControlInfo, processcontrol)
+            xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.SystemServices.GetProcessControlInfo, processcontrol)
             nudYear.Value = processcontrol.FederalCurrentYearStartDate.Year
             LoadMonth()
 
@@ -872,7 +872,7 @@ Public Class frmReportDialogWithGranteeAgencyClinic
         RemoveHandler cboGrantee.SelectedIndexChanged, AddressOf cboGrantee_SelectedIndexChanged
         Dim grantee As New WIC.Utilities.Grantee(New WIC.Utilities.dsGrantee)
         Try
-            Dim xmlData As String = ServiceInstance.SystemServices.GetGrantee()
+            Dim xmlData As String = WIC.ServiceAgents.ServiceInstance.SystemServices.GetGrantee()
             Dim sr As IO.StringReader
             Dim dsTranslator As WIC.Common.DataSetTranslator = New WIC.Common.DataSetTranslator
             dsTranslator.CheckForException(xmlData)

@@ -139,6 +139,11 @@ Public Class SupplementalStatisticsSummary
         ICRisk
         WomenRisk
         WCRecFormula = 7
+        IPData = IncomeProfile
+        NewDPEData = DPEProfile
+        NewICRiskCData = ICRisk
+        NewWomenRiskCData = WomenRisk
+        WCRecFormulaData = WCRecFormula
     End Enum
 
     ''' <summary>

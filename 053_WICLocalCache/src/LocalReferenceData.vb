@@ -303,6 +303,29 @@ Public Class LocalReferenceData
         ItemPurchaseSizes = ItemPurchaseSize
         lkpItemPurchaseSize = ItemPurchaseSize
         RiskFactorReferences = RiskfactorReference
+        AgencyTable = Agency
+        CountyCityByZips = CountyCityByZip
+        CountyList = County
+        County_Agency = Agency
+        EducationTopics = EducationTopic
+        LocalMunicipalityList = LocalMunicipality
+        LocalUseCaptions = LocalUseCaption
+        LocalUseCodes = LocalUseCode
+        MedicalHomes = MedicalHome
+        MstServiceSite = ServiceSite
+        ParticipantIncomeEligibilityAmount = IncomeEligibilityAmount
+        RaceEthnicityListItem = RaceEthnicity
+        SERVICE_SITE = ServiceSite
+        SP_GETCERTIFIEDSTATEPROGRAMSANDAGENCYOFFERING = ReferralItems
+        ServiceSiteList = ServiceSite
+        StateUseCaptions = StateUseCaption
+        StateUseCodes = StateUseCode
+        WicStatusRef = WicStatus
+        X_AGENCIES = Agency
+        X_SERVICE_SITES = ServiceSite
+        pk_Table_RequiredField = RequiredFields
+        tblCounty = County
+        tblLocalMunicipality = LocalMunicipality
     End Enum
 
     Private mDataPath As String

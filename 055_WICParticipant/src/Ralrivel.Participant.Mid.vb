@@ -47,6 +47,15 @@ Public Enum CertificationStepTypeEnum
     csHeightWeight
     csBloodWork
     csIncomeContact
+    BloodWork = csBloodWork
+    Completed = csReferralsAndOtherPrograms
+    EducationMaterialsGiven = csNutritionEducation
+    HeightAndWeight = csHeightWeight
+    HeightWeight = csHeightWeight
+    IncomeCalculator = csIncomeContact
+    NutritionEducation = csNutritionEducation
+    NutritionEducationStart = csNutritionEducation
+    PeerCounselorReferralsFound = csNutritionEducation
 End Enum
 
 #End Region
@@ -73,6 +82,11 @@ Public Enum ChangeHouseholdIdTypeEnum
     csRemoveCards
     csReviewNewHH
     csAddBenefitsNewHousehold
+    AddBenefitsToNewHousehold = csAddBenefitsNewHousehold
+    DetermineNewHousehold = csDetermineNewHousehold
+    RemoveBenefits = csRemoveBenefits
+    RemoveCards = csRemoveCards
+    ReviewNewHouseholdDemographics = csReviewNewHH
 End Enum
 
 #End Region
@@ -123,6 +137,14 @@ Public Enum CentralAdminReportTypeEnum
     caParticipationVsEnrollment
     caBreastfeedingInitiation
     caBreastfeedingSummary
+    HowClientsHeardAboutWICReport = caHowHeard
+    HowHeard = caHowHeard
+    ctHowClientHeardAboutWic = caHowHeard
+    IneligibilitySummary = caIneligibility
+    IneligibilitySummaryReport = caIneligibility
+    ctIneligibilities = caIneligibility
+    ReferralByOutsideAgencyReport = caWicReferrals
+    ctWicReferral = caWicReferrals
 End Enum
 
 #End Region
@@ -139,6 +161,21 @@ Public Enum ClinicReportTypeEnum
     csAverageParticipantsPerFoodInstrumentType
     csAgencyVoucherAuditReport
     csParticipantByProirityCategory
+    AgencyVoucherAuditReport = csAgencyVoucherAuditReport
+    VoucherAudit = csAgencyVoucherAuditReport
+    AverageParticipantsPerFormulaType = csAverageParticipantsPerFoodInstrumentType
+    BreastFeedingCounselorContactSummary = csBreastfeedingCounselorContact
+    BreastFeedingPeerCounselorContacts = csBreastfeedingPeerCounselorContacts
+    BreastfeedingSummary = csBreastfeedingSummaryReport
+    ClinicBFSummaryReport = csBreastfeedingSummaryReport
+    ParticipantHighRisk = csParticipantHighRiskReport
+    ParticipantHighRiskReport = csParticipantHighRiskReport
+    ParticipationByCategoryPriorityEthnicityReport = csParticipantByProirityCategory
+    ParticipationByEthnicityGroupPriorityCategory = csParticipantByProirityCategory
+    PeerCounselorPrenatalReferral = csPeerCounselorPrenatalReferralReport
+    PrenatalPeerCounselorReferral = csPeerCounselorPrenatalReferralReport
+    ParticipantEligibilityVerificationStatusReport = 9   ' no caller sets it; a report of its own
+    NumberOfAttendedRemainingRowsPerMonth = 10   ' no caller sets it; a report of its own
 End Enum
 
 #End Region

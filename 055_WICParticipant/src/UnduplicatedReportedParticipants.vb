@@ -32,6 +32,9 @@ Public Class UnduplicatedReportedParticipants
         Grantee = 3
         Agency = 4
         Clinic = 5
+        LocalAgency = Agency
+        None = All
+        Statewide = State
     End Enum
 
     Private mUnduplicatedParticipantReportData As dsUnduplicatedParticipantReportData

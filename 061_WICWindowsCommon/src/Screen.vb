@@ -52,6 +52,9 @@ Public Class Screen
         Previous = ButtonPrevious
         SignatureOK = ButtonOk
         SignatureCancel = ButtonCancel
+        Cancel = ButtonCancel
+        Forward = ButtonNext
+        OK = ButtonOk
     End Enum
     Public Enum NavigationStyleTypeEnum As Integer
         NavNone = 0
@@ -60,11 +63,14 @@ Public Class Screen
         None = NavNone
         [Next] = NavNext
         Next_Previous = NavPrevNext
+        DoneOnly = NavNone
     End Enum
     Public Enum ScreenTypeEnum As Integer
         Text = 0
         Signature = 1
         SignaturePrompt = Signature
+        Large = Signature
+        Standard = Text
     End Enum
     Public Property ScreenType() As ScreenTypeEnum
         Get

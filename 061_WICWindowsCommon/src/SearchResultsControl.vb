@@ -310,6 +310,7 @@ Public Class SearchResultsControl
         AdvancedOptions
         MoveUp
         MoveDown
+        Advanced = AdvancedOptions
     End Enum
     Private mItemName As String
     Public Sub New()

@@ -57,6 +57,7 @@ Partial Public Class frmReportDialogWithMonthYear
         etFIRedeemed85PercentMax
         etSummaryStatistics
         etNothing
+        StateOffice = etSummaryStatistics
     End Enum
 
     ''' <summary>

@@ -43,6 +43,22 @@ Public Class BfDurationIsBfInvoker
     Private ReadOnly sprocDataSetType As Type
 
 
+    Private mUserName As String
+
+    ''' <summary>
+    ''' The user printed through parUserId: the id given to the constructor without the dialog,
+    ''' otherwise the name of the user logged on.
+    ''' </summary>
+    Public Shadows Property UserName() As String
+        Get
+            If mUserName IsNot Nothing Then Return mUserName
+            Return MyBase.UserName
+        End Get
+        Set(ByVal value As String)
+            mUserName = value
+        End Set
+    End Property
+
     ''' <summary>
     ''' Constructor for use without the dialog: no icon and not clinic mode. UserName is set
     ''' afterwards because it is printed through parUserId.

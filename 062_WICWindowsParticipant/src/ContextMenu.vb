@@ -414,7 +414,7 @@ Public Class ContextMenu
                     'then deassociate the old staff member from the current thread and reassociate with the new staff member
                     Dim staffRoles As Roles = CType(System.Threading.Thread.CurrentPrincipal, IStaffMember).Roles
                     System.Threading.Thread.CurrentPrincipal = StaffMemberFactory.Create(theUser, staffRoles, location)
-                    ServiceInstance.ResetSecurityCredentials()
+                    WIC.ServiceAgents.ServiceInstance.ResetSecurityCredentials()
                 End If
 
                 If WIC.LocalCache.BusinessRules.TheStateUsesLocalMIMETOServers() Then
@@ -428,7 +428,7 @@ Public Class ContextMenu
                         'then deassociate the old staff member from the current thread and reassociate with the new staff member
                         Dim lRoles As Roles = CType(System.Threading.Thread.CurrentPrincipal, IStaffMember).Roles
                         System.Threading.Thread.CurrentPrincipal = StaffMemberFactory.Create(theUser, lRoles, location)
-                        ServiceInstance.ResetSecurityCredentials()
+                        WIC.ServiceAgents.ServiceInstance.ResetSecurityCredentials()
 
                         If ServiceAgents.Instance.SystemServicesAgent.PingWebService Then
 

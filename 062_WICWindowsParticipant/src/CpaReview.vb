@@ -145,7 +145,7 @@ Public Class CpaReview
                         If Me.mParticipant.EducationContacts.Count > 0 Then
                             Me.mParticipant.EducationContacts.Sort("ContactDate", SortDirection.Ascending)
 
-                            For Each educationContact As EducationContact In Me.mParticipant.EducationContacts
+                            For Each educationContact As WIC.Participant.EducationContact In Me.mParticipant.EducationContacts
                                 ' Only contacts dated on or after the member's CertStartDate count
                                 ' toward the total.
                                 If educationContact.ContactDate >= Me.mParticipant.Member.CertStartDate Then
@@ -184,7 +184,7 @@ Public Class CpaReview
 
         'Needs to be re-certifying and not be educationvalidated
         If mParticipant.Certification IsNot Nothing AndAlso mParticipant.Certifications IsNot Nothing Then
-            Dim certs As Certifications = mParticipant.Certifications
+            Dim certs As WIC.Participant.Certifications = mParticipant.Certifications
             Dim certStartDate As Date = mParticipant.Certification.StartDate
             Dim filters As New Filters
             filters.Add(New Filter("StartDate", OperatorType.LessThan, certStartDate), ComparerType.And)

@@ -84,7 +84,7 @@ Public Class InterviewAgencyQuestionWizard
         End With
     End Function
 
-    Public Function ShowDialog() As DialogResult Implements IInterviewAgencyPackage.ShowDialog
+    Public Function ShowDialog() As DialogResult
         Dim lDialogResult As DialogResult = DialogResult.None
         ' None or No shows page 1 and Yes shows page 2; only OK or Cancel ends the loop and is
         ' returned.

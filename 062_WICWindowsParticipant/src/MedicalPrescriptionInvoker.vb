@@ -82,11 +82,11 @@ Public Class MedicalPrescriptionInvoker
     Protected Overrides Function GetReportData(ByVal ReportDialog As Form) As System.Data.DataSet
         Dim ListItems As New MedicalPrescriptionListItems
 
-        Dim rptdlgbase As frmReportDialogBase
+        Dim rptdlgbase As WIC.Windows.Common.frmReportDialogBase
         Dim dsReportData As DataSet = Nothing
-        If TypeOf ReportDialog Is frmReportDialogBase Then
+        If TypeOf ReportDialog Is WIC.Windows.Common.frmReportDialogBase Then
 
-            rptdlgbase = CType(ReportDialog, frmReportDialogBase)
+            rptdlgbase = CType(ReportDialog, WIC.Windows.Common.frmReportDialogBase)
             OutputDestination = rptdlgbase.OutputDestination
             ReportPeriod = rptdlgbase.DisplayMonthYear
             ListItems = ServiceAgents.Instance.ParticipantServicesAgent().GetMedicalPrescriptionsReportData(rptdlgbase.Year, rptdlgbase.Month, rptdlgbase.GranteeIDs, rptdlgbase.AgencyIDs, rptdlgbase.ServiceSiteIDs, ReturnSpecialFormulaItems(), ReturnFoodItems())
@@ -97,7 +97,7 @@ Public Class MedicalPrescriptionInvoker
             ' OutputDestination is not read from a dialog on this path, so it keeps whatever
             ' value it already has.
             ReportPeriod = "Month of " & FromDate.ToString("MMMM yyyy")
-            Dim ParticipantSvc As New ParticipantManager
+            Dim ParticipantSvc As New WIC.Participant.ParticipantManager
             ParticipantSvc.DBHelper = Me.DBHelper
             dsReportData = ParticipantSvc.GetMedicalPrescriptionsReportData(CStr(FromDate.Year), CStr(FromDate.Month), Nothing, Nothing, Nothing, ReturnSpecialFormulaItems(), ReturnFoodItems())
 

@@ -31,7 +31,7 @@ Public Class PCContactPendingBfInvoker
 	Private ReadOnly sprocDataSetType As Type = GetType(dsPCContactPending)
 
 	Public Sub New(ByVal dialogIcon As Icon, Optional ByVal isClinic As Boolean = False)
-		MyBase.New( , dialogIcon)
+		MyBase.New(CrystalReportTypeEnum.None, dialogIcon)
 
 		HelpTopicID = RPT_HELP_TOPIC_ID
 		HelpKeyword = RPT_HELP_TOPIC

@@ -25,7 +25,7 @@ Public Class PCContactPendingPnInvoker
 	Private ReadOnly sprocDataSetType As Type = GetType(dsPCContactPendingPn)
 
 	Public Sub New(ByVal dialogIcon As Icon, Optional ByVal isClinic As Boolean = False)
-		MyBase.New( , dialogIcon)
+		MyBase.New(CrystalReportTypeEnum.None, dialogIcon)
 
 		HelpTopicID = RPT_HELP_TOPIC_ID
 		HelpKeyword = RPT_HELP_TOPIC

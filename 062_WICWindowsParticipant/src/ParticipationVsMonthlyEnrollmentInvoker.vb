@@ -63,6 +63,8 @@ Public Class ParticipationVsMonthlyEnrollmentInvoker
             ' it is set here from the dialog.
             Me.OutputDestination = dialog.OutputDestination
             Me.ReportPeriod = dialog.DisplayMonthYear
+            ' The chosen report month, which GetReportDefinition builds its group headings from.
+            Me.FromDate = New Date(CInt(dialog.Year), CInt(dialog.Month), 1)
 
             Dim ReportBy As StateOfficeReportEnum
             ' The site variant never shows Report By, so Site is forced instead of reading the
@@ -92,9 +94,7 @@ Public Class ParticipationVsMonthlyEnrollmentInvoker
     Protected Overrides Function GetReportDefinition() As WIC.Reporting.TTXReportDefinition
         Dim reportDefinition As WIC.Reporting.TTXReportDefinition = MyBase.GetReportDefinition
 
-        ' Both casts require the base to return a ReportDefinition; any other type throws
-        ' InvalidCastException.
-        Dim reportParams As List(Of WIC.Reporting.ReportParameter) = CType(reportDefinition, WIC.Reporting.ReportDefinition).GetDefaultCrystalParameters(False)
+        Dim reportParams As List(Of WIC.Reporting.ReportParameter) = reportDefinition.GetDefaultCrystalParameters(False)
 
         Dim fieldMappings As New List(Of TTXFieldMapping)
         fieldMappings.Add(New TTXFieldMapping("Description", "Description", "Total", "@"))
@@ -108,7 +108,7 @@ Public Class ParticipationVsMonthlyEnrollmentInvoker
 
         ' The chosen report month. Groups A, B and C are that month minus two, minus one and
         ' the month itself: for March, January, February and March.
-        Dim endDate As DateTime = CType(reportDefinition, WIC.Reporting.ReportDefinition).StartDate
+        Dim endDate As DateTime = Me.FromDate
 
         Dim currentMonthEnd As DateTime = Me.ProcessControl.CurrentMonthEndDate
         ' Only month and year are compared below, so AddMonths trimming the day (31st to 30th)
@@ -237,7 +237,8 @@ Public Class ParticipationVsMonthlyEnrollmentInvoker
         End If
 
         ' Replaces the parameters with the defaults plus the three headings added above.
-        CType(reportDefinition, WIC.Reporting.ReportDefinition).Parameters = reportParams.ToArray
+        reportDefinition.Parameters = reportParams.ToArray
+
 
         Return reportDefinition
     End Function

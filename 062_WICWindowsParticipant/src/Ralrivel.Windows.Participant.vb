@@ -1074,7 +1074,7 @@ Partial Public Class frmGenerateReports
         Dim repDlg As frmReportDialogWithReportByClinic
         Dim reportMonth as String
         Dim invokedFromType As InvokedFromTypeEnum
-        Dim screenType as WIC.ServiceAgents.CaseLoadServices.StateOfficeReportEnum
+        Dim screenType as WIC.Common.StateOfficeReportEnum
         Dim reportData As New WIC.Reporting.ReportData()
         Dim reportCollection As String
         Dim clinicId As String = String.Empty, agencyId As String = String.Empty, granteeId As String = String.Empty
@@ -1101,23 +1101,23 @@ Partial Public Class frmGenerateReports
                 ' sends none. IDs that are not set stay as empty strings. The grantee is added
                 ' to the clinic and agency scopes only when grantees are enabled.
                 If repDlg.rdoClinic.Checked Then
-                    screenType = WIC.ServiceAgents.CaseLoadServices.StateOfficeReportEnum.ClinicReport
+                    screenType = WIC.Common.StateOfficeReportEnum.ClinicReport
                     agencyId = repDlg.cboAgency.SelectedValue
                     clinicId = repDlg.cboClinic.SelectedValue
                     If LocalCache.BusinessRules.GetIncludeGranteesEnabled Then
                         granteeId = repDlg.GranteeId
                     End If
                 Else If repDlg.rdoAgency.Checked Then
-                    screenType = WIC.ServiceAgents.CaseLoadServices.StateOfficeReportEnum.AgencyReport
+                    screenType = WIC.Common.StateOfficeReportEnum.AgencyReport
                     agencyId = repDlg.AgencyId
                     If LocalCache.BusinessRules.GetIncludeGranteesEnabled Then
                         granteeId = repDlg.GranteeId
                     End If
                 Else If repDlg.rdoGrantee.Checked Then
-                    screenType = WIC.ServiceAgents.CaseLoadServices.StateOfficeReportEnum.GranteeReport
+                    screenType = WIC.Common.StateOfficeReportEnum.GranteeReport
                     granteeId = repDlg.GranteeId
                 Else If repDlg.rdoState.Checked Then
-                    screenType = WIC.ServiceAgents.CaseLoadServices.StateOfficeReportEnum.StateReport
+                    screenType = WIC.Common.StateOfficeReportEnum.StateReport
                 End If
                 ' The service returns XML. The translator fills reportData from it, and
                 ' reportData then supplies the rows, the parameters and the report name.

@@ -94,7 +94,7 @@ Public Class ReportedParticipationListInvoker
     ' use the data in the order returned.
     If MyBase.OutputDestination = WIC.Reporting.OutputDestination.App Then DBUtil.SetOrdinals(MyBase.ReportData, retVal.GetColumnOrdinals)
 
-    CType(retVal, WIC.Reporting.DataDrivenReportDefinition).Data = MyBase.ReportData
+    retVal.Data = MyBase.ReportData
     retVal.Parameters = params.ToArray
 
     Return retVal

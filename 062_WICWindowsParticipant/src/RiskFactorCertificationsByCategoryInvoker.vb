@@ -79,7 +79,7 @@ Public Class RiskFactorCertificationsByCategoryInvoker
     params.Add(New ReportParameter("USERNAME", Me.UserName))
     params.Add(New ReportParameter("RPTSUBNAME", Me.ReportName))
     retVal.Parameters = params.ToArray
-    CType(retVal, DataDrivenReportDefinition).Data = Me.ReportData
+    retVal.Data = Me.ReportData
     Return retVal
   End Function
 

@@ -132,7 +132,7 @@ Public Class StatewideEducationReportInvoker
         retVal.TTXTableMapping = New StatewideEducationContactReportMapping
 
         retVal.Parameters = params.ToArray
-        CType(retVal, DataDrivenReportDefinition).Data = Me.ReportData
+        retVal.Data = Me.ReportData
         Return retVal
     End Function
 End Class

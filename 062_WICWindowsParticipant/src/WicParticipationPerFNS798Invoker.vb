@@ -105,7 +105,7 @@ Public Class WicParticipationPerFNS798Invoker
         ' lines.
         parms.Add(New ReportParameter("AVG", "C/O" & vbCr & "AVG"))
         parms.Add(New ReportParameter("ReportBy", System.Enum.GetName(GetType(StateOfficeReportEnum), ReportBy)))
-        parms.Add(New ReportParameter("RowCount", CStr(RowCount)))
+        parms.Add(New ReportParameter("RowCount", CStr(rptDef.RowCount)))
         ''Define Table schema
         Dim fields As New List(Of TTXFieldMapping)
         ' Fields are added in the order they appear in the mapping array.

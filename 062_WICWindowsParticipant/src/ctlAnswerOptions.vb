@@ -357,7 +357,7 @@ Partial Public Class ctlAnswerOptions
         ' Both sides go through String.Empty so Nothing and "" compare equal. The IDs are compared
         ' as one comma-joined string, so the same IDs in another order count as a change.
         Dim currentRiskFactorIDs As String = String.Empty & RiskFactorID
-        Dim proposedRiskFactorIDs As String = String.Empty & RiskFactorReference.GetRiskFactorIDs(cboRiskFactor, ","c)
+        Dim proposedRiskFactorIDs As String = String.Empty & WIC.Participant.ReferenceDictionary.RiskFactorReference.GetRiskFactorIDs(cboRiskFactor, ","c)
         If currentRiskFactorIDs <> proposedRiskFactorIDs Then
             Return True
         End If
@@ -433,7 +433,7 @@ Partial Public Class ctlAnswerOptions
 
         Package.Answer.RequireComment = chkRequireComment.Checked
 
-        RiskFactorID = RiskFactorReference.GetRiskFactorIDs(cboRiskFactor, ","c)
+        RiskFactorID = WIC.Participant.ReferenceDictionary.RiskFactorReference.GetRiskFactorIDs(cboRiskFactor, ","c)
 
         If cboNextQuestion.SelectedIndex >= 0 Then
             Package.Answer.NextInterviewQuestionID = TargetQuestions(cboNextQuestion.SelectedIndex).InterviewQuestionID
@@ -474,14 +474,28 @@ Partial Public Class ctlAnswerOptions
         LoadNextQuestionData()
     End Sub
 
+    ''' <summary>
+    ''' Shows the answer being edited: its text (from the package's answer texts) and whether it
+    ''' requires a comment.
+    ''' </summary>
+    Private Sub LoadAnswerData()
+        Dim descriptions As KeyValuePairCollection = Package.GetDescriptions(Package.Answer)
+        txtAnswer.Text = String.Empty
+        For Each pair As WIC.Common.KeyValuePair In descriptions
+            txtAnswer.Text = DisplayString(CStr(pair.Value))
+        Next
+        chkRequireComment.Checked = Package.Answer.RequireComment
+    End Sub
+
     Private Sub LoadRiskFactors()
+
         ' The risk factor list is filled once per control. The saved selection is reapplied on
         ' every load.
         If cboRiskFactor.Items.Count = 0 Then
-            RiskFactorReference.Load(cboRiskFactor, Package.Agency.WICStatus, Package.Agency.AgeCategoryID, Package.Agency.AmountBreastfeeding, Nothing, Package.Question.EffectiveDate, Package.Question.EndDate)
+            WIC.Participant.ReferenceDictionary.RiskFactorReference.Load(cboRiskFactor, Package.Agency.WICStatus, Package.Agency.AgeCategoryID, Package.Agency.AmountBreastfeeding, Nothing, Package.Question.EffectiveDate, Package.Question.EndDate)
         End If
         ResetComboBox(cboRiskFactor)
-        RiskFactorReference.SetRiskFactorIDs(cboRiskFactor, RiskFactorID, ","c)
+        WIC.Participant.ReferenceDictionary.RiskFactorReference.SetRiskFactorIDs(cboRiskFactor, RiskFactorID, ","c)
     End Sub
 
     Private Sub LoadAnswerNextActions()
@@ -616,7 +630,7 @@ Partial Public Class ctlAnswerOptions
         Try
             MyBase.OnLoad(e)
 
-            If Not Utilities.DesignMode(Me) Then
+            If Not WIC.Common.Utilities.DesignMode(Me) Then
                 LoadData()
 
                 ' Every editor stays disabled in Searching mode and in any mode ordered at or

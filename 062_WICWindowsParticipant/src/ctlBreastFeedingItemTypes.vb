@@ -29,7 +29,7 @@ Public Class ctlBreastFeedingItemTypes
         Dim oProductlist As New ProductListItems()
 
         Try
-            oProductlist = InventoryServicesAgent.GetProducts()
+            oProductlist = Instance.InventoryServicesAgent().GetProducts()
 
             With lstBreastFeedingItemTypes
                 ' A private BindingContext keeps this list's position and selection apart from any

@@ -104,7 +104,7 @@ Public Class ctlCertificationHistory
         Dim nCertHistorySubItemImageIndex As ImageIndex
 
         Try
-            oCertificationHistory = CType(ParticipantServicesAgent.GetCertificationHistory(StateWicID).Copy(), dsCertificationHistory)
+            oCertificationHistory = CType(Instance.ParticipantServicesAgent().GetCertificationHistory(StateWicID).Copy(), dsCertificationHistory)
 
             tvCertificationHistory.Nodes.Clear()
 
@@ -129,7 +129,7 @@ Public Class ctlCertificationHistory
                     ' date> - <ineligible reason>", with one service call per such row.
                     ' AfterSelect parses this shape, so the prefix, the word Attempt and the " - "
                     ' separator must stay.
-                    cert = ParticipantServicesAgent.GetCertification(CInt(Row("CERTIFICATIONID")))
+                    cert = Instance.ParticipantServicesAgent().GetCertification(CInt(Row("CERTIFICATIONID")))
                     Row("CERTHISTORYLINE") = "Certification Attempt " + cert.StartDate.ToShortDateString + " - " + GetListItemDescription(DictionaryCategoryEnum.IneligibleReason, cert.IneligibleReasonCode, False)
                     cert = Nothing
                 End If

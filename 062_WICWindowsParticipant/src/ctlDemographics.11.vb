@@ -196,7 +196,7 @@ Partial Public Class ctlDemographics
 
     Private Sub AddressKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMailAddress.KeyPress, txtResidenceAddress.KeyPress
         Try
-            e.Handled = Not WIC.Common.Utilities.IsAddressCharacter(AscW(e.KeyChar))
+            e.Handled = Not WIC.Common.Utilities.IsAddressValid(AscW(e.KeyChar))
         Catch ex As Exception
             CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         End Try

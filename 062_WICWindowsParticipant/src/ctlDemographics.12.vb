@@ -162,7 +162,7 @@ Partial Public Class ctlDemographics
                     ' race/ethnicity and tribe applied, so other values edited on the screen are
                     ' not sent. mParticipant then becomes the returned record, which was built
                     ' from that snapshot.
-                    mParticipant = ParticipantServicesAgent.SaveParticipant(originalParticipant)
+                    mParticipant = Instance.ParticipantServicesAgent().SaveParticipant(originalParticipant)
                     ' The snapshot takes the saved codes so the comparison above no longer sees a
                     ' difference, and choosing the same values again does not trigger another
                     ' save.
@@ -280,7 +280,7 @@ Partial Public Class ctlDemographics
 
                 'Launch IC
 
-                Inc = ParticipantServicesAgent.CreateIncomeContact(mParticipant.StateWicID)
+                Inc = Instance.ParticipantServicesAgent().CreateIncomeContact(mParticipant.StateWicID)
 
                 oincomecalculator.CurrentIncomeContact = Inc
 
@@ -312,7 +312,7 @@ Partial Public Class ctlDemographics
                     If Not IsViewOnly Then
                         If Not mParticipant.Certification Is Nothing And oincomecalculator.MarkedApplicantIneligible = True Then
                             ' Refresh the participant and mark them as income ineligible
-                            mParticipant = ParticipantServicesAgent.GetParticipant(mParticipant.Member.StateWicId)
+                            mParticipant = Instance.ParticipantServicesAgent().GetParticipant(mParticipant.Member.StateWicId)
                             mParticipant.Certification.IneligibleReasonCode = CertIneligibleReasonEnum.Income
                             mParticipant.Certification.IneligibleDate = Today
                         Else

@@ -383,7 +383,7 @@ Partial Public Class ctlDemographics
         Me.ucboReasonNotPresent.Enabled = False
         Me.ucboReasonNotPresent.Location = New System.Drawing.Point(612, 322)
         Me.ucboReasonNotPresent.Name = "ucboReasonNotPresent"
-        Me.ucboReasonNotPresent.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboReasonNotPresent.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboReasonNotPresent.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboReasonNotPresent.Size = New System.Drawing.Size(123, 21)
         Me.ucboReasonNotPresent.TabIndex = 28
@@ -406,7 +406,7 @@ Partial Public Class ctlDemographics
         Me.ucboResidencyProof.Location = New System.Drawing.Point(579, 291)
         Me.ucboResidencyProof.MaxDropDownItems = 20
         Me.ucboResidencyProof.Name = "ucboResidencyProof"
-        Me.ucboResidencyProof.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboResidencyProof.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboResidencyProof.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboResidencyProof.Size = New System.Drawing.Size(156, 21)
         Me.ucboResidencyProof.TabIndex = 22
@@ -429,7 +429,7 @@ Partial Public Class ctlDemographics
         Me.ucboIDProof.Location = New System.Drawing.Point(579, 261)
         Me.ucboIDProof.MaxDropDownItems = 20
         Me.ucboIDProof.Name = "ucboIDProof"
-        Me.ucboIDProof.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboIDProof.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboIDProof.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboIDProof.Size = New System.Drawing.Size(156, 21)
         Me.ucboIDProof.TabIndex = 21
@@ -451,7 +451,7 @@ Partial Public Class ctlDemographics
         Me.ucboGender.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboGender.Location = New System.Drawing.Point(663, 16)
         Me.ucboGender.Name = "ucboGender"
-        Me.ucboGender.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboGender.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboGender.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboGender.Size = New System.Drawing.Size(68, 21)
         Me.ucboGender.TabIndex = 4

@@ -511,7 +511,7 @@ Partial Public Class ctlDemographics
         Me.ucboMedicalHomeType.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboMedicalHomeType.Location = New System.Drawing.Point(576, 209)
         Me.ucboMedicalHomeType.Name = "ucboMedicalHomeType"
-        Me.ucboMedicalHomeType.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboMedicalHomeType.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboMedicalHomeType.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboMedicalHomeType.Size = New System.Drawing.Size(164, 22)
         Me.ucboMedicalHomeType.TabIndex = 20
@@ -530,7 +530,7 @@ Partial Public Class ctlDemographics
         Me.ucboInsuranceType.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboInsuranceType.Location = New System.Drawing.Point(576, 184)
         Me.ucboInsuranceType.Name = "ucboInsuranceType"
-        Me.ucboInsuranceType.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboInsuranceType.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboInsuranceType.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboInsuranceType.Size = New System.Drawing.Size(164, 21)
         Me.ucboInsuranceType.TabIndex = 19
@@ -549,7 +549,7 @@ Partial Public Class ctlDemographics
         Me.ucboDisability.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboDisability.Location = New System.Drawing.Point(576, 161)
         Me.ucboDisability.Name = "ucboDisability"
-        Me.ucboDisability.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboDisability.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboDisability.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboDisability.Size = New System.Drawing.Size(164, 21)
         Me.ucboDisability.TabIndex = 18
@@ -568,7 +568,7 @@ Partial Public Class ctlDemographics
         Me.ucboHowHeardWic.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboHowHeardWic.Location = New System.Drawing.Point(576, 40)
         Me.ucboHowHeardWic.Name = "ucboHowHeardWic"
-        Me.ucboHowHeardWic.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboHowHeardWic.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboHowHeardWic.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboHowHeardWic.Size = New System.Drawing.Size(164, 22)
         Me.ucboHowHeardWic.TabIndex = 16

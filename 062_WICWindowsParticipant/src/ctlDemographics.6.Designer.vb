@@ -388,7 +388,7 @@ Partial Public Class ctlDemographics
         Me.ucboRegisterToVote.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboRegisterToVote.Location = New System.Drawing.Point(263, 105)
         Me.ucboRegisterToVote.Name = "ucboRegisterToVote"
-        Me.ucboRegisterToVote.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboRegisterToVote.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboRegisterToVote.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboRegisterToVote.Size = New System.Drawing.Size(257, 21)
         Me.ucboRegisterToVote.TabIndex = 17
@@ -421,7 +421,7 @@ Partial Public Class ctlDemographics
         Me.ucboEducationLevel.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboEducationLevel.Location = New System.Drawing.Point(263, 77)
         Me.ucboEducationLevel.Name = "ucboEducationLevel"
-        Me.ucboEducationLevel.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboEducationLevel.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboEducationLevel.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboEducationLevel.Size = New System.Drawing.Size(257, 21)
         Me.ucboEducationLevel.TabIndex = 16
@@ -465,7 +465,7 @@ Partial Public Class ctlDemographics
         Me.ucboMaritalStatus.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboMaritalStatus.Location = New System.Drawing.Point(263, 48)
         Me.ucboMaritalStatus.Name = "ucboMaritalStatus"
-        Me.ucboMaritalStatus.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboMaritalStatus.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboMaritalStatus.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboMaritalStatus.Size = New System.Drawing.Size(257, 21)
         Me.ucboMaritalStatus.TabIndex = 15
@@ -487,7 +487,7 @@ Partial Public Class ctlDemographics
         Me.ucboRelationshipRepresentative.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboRelationshipRepresentative.Location = New System.Drawing.Point(597, 16)
         Me.ucboRelationshipRepresentative.Name = "ucboRelationshipRepresentative"
-        Me.ucboRelationshipRepresentative.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboRelationshipRepresentative.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboRelationshipRepresentative.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboRelationshipRepresentative.Size = New System.Drawing.Size(116, 21)
         Me.ucboRelationshipRepresentative.TabIndex = 14
@@ -613,7 +613,7 @@ Partial Public Class ctlDemographics
         Me.ucboLanguage2.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboLanguage2.Location = New System.Drawing.Point(186, 47)
         Me.ucboLanguage2.Name = "ucboLanguage2"
-        Me.ucboLanguage2.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboLanguage2.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboLanguage2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboLanguage2.Size = New System.Drawing.Size(136, 21)
         Me.ucboLanguage2.TabIndex = 8
@@ -635,7 +635,7 @@ Partial Public Class ctlDemographics
         Me.ucboCorrespondencePreference.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboCorrespondencePreference.Location = New System.Drawing.Point(624, 18)
         Me.ucboCorrespondencePreference.Name = "ucboCorrespondencePreference"
-        Me.ucboCorrespondencePreference.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboCorrespondencePreference.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboCorrespondencePreference.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboCorrespondencePreference.Size = New System.Drawing.Size(89, 21)
         Me.ucboCorrespondencePreference.TabIndex = 6
@@ -733,7 +733,7 @@ Partial Public Class ctlDemographics
         Me.ucboLanguage1.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboLanguage1.Location = New System.Drawing.Point(186, 18)
         Me.ucboLanguage1.Name = "ucboLanguage1"
-        Me.ucboLanguage1.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboLanguage1.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboLanguage1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboLanguage1.Size = New System.Drawing.Size(136, 21)
         Me.ucboLanguage1.TabIndex = 1

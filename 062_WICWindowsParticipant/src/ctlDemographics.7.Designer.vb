@@ -237,7 +237,7 @@ Partial Public Class ctlDemographics
         Me.ucboRelationshipAltRepresentative2.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboRelationshipAltRepresentative2.Location = New System.Drawing.Point(597, 20)
         Me.ucboRelationshipAltRepresentative2.Name = "ucboRelationshipAltRepresentative2"
-        Me.ucboRelationshipAltRepresentative2.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboRelationshipAltRepresentative2.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboRelationshipAltRepresentative2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboRelationshipAltRepresentative2.Size = New System.Drawing.Size(116, 21)
         Me.ucboRelationshipAltRepresentative2.TabIndex = 33
@@ -336,7 +336,7 @@ Partial Public Class ctlDemographics
         Me.ucboRelationshipAltRepresentative1.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboRelationshipAltRepresentative1.Location = New System.Drawing.Point(597, 20)
         Me.ucboRelationshipAltRepresentative1.Name = "ucboRelationshipAltRepresentative1"
-        Me.ucboRelationshipAltRepresentative1.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboRelationshipAltRepresentative1.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboRelationshipAltRepresentative1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboRelationshipAltRepresentative1.Size = New System.Drawing.Size(116, 21)
         Me.ucboRelationshipAltRepresentative1.TabIndex = 23

@@ -33,7 +33,7 @@ Public Class ctlFIHistory
     Private mParticipantShoppingList As dsEBTIssuance.AggregatedDataTable = Nothing
     Private mParticipantWicId As String = Nothing
 
-    Private mCertifications As Certifications = Nothing
+    Private mCertifications As WIC.Participant.Certifications = Nothing
 
 #End Region
 
@@ -112,11 +112,11 @@ Public Class ctlFIHistory
         End Set
     End Property
 
-    Public Property Certifications() As Certifications
+    Public Property Certifications() As WIC.Participant.Certifications
         Get
             Return mCertifications
         End Get
-        Set(ByVal value As Certifications)
+        Set(ByVal value As WIC.Participant.Certifications)
             mCertifications = value
         End Set
     End Property
@@ -262,7 +262,7 @@ Public Class ctlFIHistory
         If Not mCertifications Is Nothing Then
 
             Dim filters As Filters = New Filters
-            Dim FoundParticipantCerts As Certifications = New Certifications
+            Dim FoundParticipantCerts As WIC.Participant.Certifications = New WIC.Participant.Certifications
             filters.Add(New Filter("StartDate", OperatorType.LessThanOrEqualTo, pfdtu), ComparerType.And)
             filters.Add(New Filter("EndDate", OperatorType.GreaterThanOrEqualTo, pfdtu), ComparerType.And)
 
@@ -276,7 +276,7 @@ Public Class ctlFIHistory
                 ' covering certifications.
                 Dim startDate As Date = FoundParticipantCerts(FoundParticipantCerts.Count - 1).StartDate
 
-                Dim FinalFoundParticipantCerts As Certifications = New Certifications
+                Dim FinalFoundParticipantCerts As WIC.Participant.Certifications = New WIC.Participant.Certifications
 
                 filters.Clear()
                 filters.Add(New Filter("StartDate", OperatorType.Equal, startDate), ComparerType.And)
@@ -285,7 +285,7 @@ Public Class ctlFIHistory
                 ' the same start that ends before the date still widens the range.
                 FinalFoundParticipantCerts = mCertifications.Search(filters)
                 If FinalFoundParticipantCerts.Count > 0 Then
-                    For Each ThisCert As Certification In FinalFoundParticipantCerts
+                    For Each ThisCert As WIC.Participant.Certification In FinalFoundParticipantCerts
                         If ThisCert.EffectiveDate < lowCertEffDate Then
                             lowCertEffDate = ThisCert.EffectiveDate
                         End If
@@ -667,7 +667,7 @@ Public Class ctlFIHistory
             ' when there are no notifications.
             Dim aShipmentNotificationItems As DirectShipmentNotificationItems = Instance.FoodInstrumentServiceAgent.GetDirectShipmentOrderNotifications(mSelectedFIHistoryItem.SerialNumber)
             If aShipmentNotificationItems IsNot Nothing AndAlso aShipmentNotificationItems.Count > 0 Then
-                Dim dsnReport As DirectShipmentOfFormulaNotificationReport = New DirectShipmentOfFormulaNotificationReport(aShipmentNotificationItems, DirectShipmentOfFormulaNotificationReport.TemplateType.Order)
+                Dim dsnReport As DirectShipmentOfFormulaNotificationReport = New DirectShipmentOfFormulaNotificationReport(aShipmentNotificationItems, DirectShipmentOfFormulaNotificationReport.TemplateType.PrintOrder)
                 dsnReport.Print()
             End If
         Catch ex As Exception
@@ -682,7 +682,7 @@ Public Class ctlFIHistory
         Try
             Dim aShipmentNotificationItems As DirectShipmentNotificationItems = Instance.FoodInstrumentServiceAgent.GetDirectShipmentOrderNotifications(mSelectedFIHistoryItem.SerialNumber)
             If aShipmentNotificationItems IsNot Nothing AndAlso aShipmentNotificationItems.Count > 0 Then
-                Dim dsnReport As DirectShipmentOfFormulaNotificationReport = New DirectShipmentOfFormulaNotificationReport(aShipmentNotificationItems, DirectShipmentOfFormulaNotificationReport.TemplateType.Receipt)
+                Dim dsnReport As DirectShipmentOfFormulaNotificationReport = New DirectShipmentOfFormulaNotificationReport(aShipmentNotificationItems, DirectShipmentOfFormulaNotificationReport.TemplateType.PrintReceipt)
                 dsnReport.Print()
             End If
         Catch ex As Exception

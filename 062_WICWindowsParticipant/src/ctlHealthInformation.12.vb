@@ -164,7 +164,7 @@ Partial Public Class ctlHealthInformation
                         ' A birth date of today fails as well as a future one.
                         If uccMotherBirthDate.Value >= Date.Today Then
                             mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Hard, "Mother's Birth Date must be less than today.", "", "MothersBirthDate")
-                        ElseIf Utilities.GetAgeInYears(uccMotherBirthDate.Value, Date.Today) < WICMotherMinimumAge Then
+                        ElseIf WIC.Common.Utilities.GetAgeInYears(uccMotherBirthDate.Value, Date.Today) < WICMotherMinimumAge Then
                             mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Hard, "Invalid date entered. A woman on WIC must be at least 10 years old.", "", "MothersBirthDate")
                         End If
                     Else
@@ -198,7 +198,7 @@ Partial Public Class ctlHealthInformation
                         mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Hard, mResourceManager.GetString(BreastfeedingNowError), "", "BreastfeedingNow")
                         ' Stays disabled in Web and Mobile modes; Mode is always
                         ' ParticipantFolder inside this branch.
-                        chkBreastfeedingNow.Enabled = Not ((Utilities.ApplicationMode = Utilities.ApplicationModeType.Web Or Utilities.ApplicationMode = Utilities.ApplicationModeType.Mobile) AndAlso _
+                        chkBreastfeedingNow.Enabled = Not ((WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.Web Or WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.Mobile) AndAlso _
                                        Mode = ModeEnum.ParticipantFolder)
                     End If
                 End If

@@ -200,7 +200,7 @@ Partial Public Class ctlHealthInformation
                   ' The value has passed IsDate, but it is checked again as text with
                   ' Utilities.IsDate. Either failure gives the same message under the same
                   ' field name.
-                  If Not Utilities.IsDate(CStr(Me.uccMotherBirthDate.Value)) Then
+                  If Not WIC.Common.Utilities.IsDate(CStr(Me.uccMotherBirthDate.Value)) Then
                      Me.mBrokenRules.Add( _
                       DRALENIA.BPDS.Rule.LevelTypeEnum.ErrorLevel, _
                       Me.mResourceManager.GetString(10004D), _
@@ -269,7 +269,7 @@ Partial Public Class ctlHealthInformation
       ' skips both this check and the range check.
       If Me.umeDatePrenatalCareBegan.Enabled AndAlso _
         Me.umeDatePrenatalCareBegan.Text.Trim.Length = 7 AndAlso _
-        Not Utilities.IsDate(Me.ConvertDate(Me.umeDatePrenatalCareBegan.Text.Trim)) Then
+        Not WIC.Common.Utilities.IsDate(Me.ConvertDate(Me.umeDatePrenatalCareBegan.Text.Trim)) Then
 
          Me.mBrokenRules.Add( _
           DRALENIA.BPDS.Rule.LevelTypeEnum.ErrorLevel, _
@@ -368,7 +368,7 @@ Partial Public Class ctlHealthInformation
          ' here, just like String.Empty.
          If Me.umeLastPregnancyEnded.Enabled AndAlso Me.umeLastPregnancyEnded.Text.Trim <> String.Empty _
                AndAlso Me.umeLastPregnancyEnded.Text.Trim <> "/" Then
-            If Not Utilities.IsDate(Me.ConvertDate(Me.umeLastPregnancyEnded.Text.Trim)) Then
+            If Not WIC.Common.Utilities.IsDate(Me.ConvertDate(Me.umeLastPregnancyEnded.Text.Trim)) Then
                Me.mBrokenRules.Add( _
                 DRALENIA.BPDS.Rule.LevelTypeEnum.ErrorLevel, _
                 Me.mResourceManager.GetString(10004D), _
@@ -385,7 +385,7 @@ Partial Public Class ctlHealthInformation
             AndAlso Me.umeLastPregnancyEnded.Enabled _
             AndAlso Me.umeLastPregnancyEnded.Text.Trim.Length = 7 _
             AndAlso IsDate(Me.uccLMPStartDate.Value) _
-            AndAlso Utilities.IsDate(Me.ConvertDate(Me.umeLastPregnancyEnded.Text.Trim)) Then
+            AndAlso WIC.Common.Utilities.IsDate(Me.ConvertDate(Me.umeLastPregnancyEnded.Text.Trim)) Then
 
             ' The last pregnancy must have ended between the participant's birth date and the
             ' start of the current LMP. Both bounds are strict, so a date equal to either one

@@ -114,7 +114,7 @@ Partial Public Class ctlHealthInformation
 
             ' Warehouse and transfer modes, or a pending certification in view-only mode, lock
             ' these fields. Otherwise each dependent field follows its own checkbox.
-            If (Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.WarehouseApplication OrElse Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.TransferApplication) OrElse (Not mParticipant.Certification Is Nothing AndAlso mParticipant.Certification.IsPending AndAlso IsViewOnly) Then ' SPIRIT - 152, 153
+            If (WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.WarehouseApplication OrElse WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.TransferApplication) OrElse (Not mParticipant.Certification Is Nothing AndAlso mParticipant.Certification.IsPending AndAlso IsViewOnly) Then ' SPIRIT - 152, 153
                 chkRequiresFoodPkg3Pregnancy.Enabled = False
                 uccFoodPkg3VerifiedPregnancy.Enabled = False
                 chkHasNotYetReceivedPrenatalCare.Enabled = False
@@ -141,7 +141,7 @@ Partial Public Class ctlHealthInformation
                 btnInfantsBornFromThisPregnancy.Enabled = True
 
 
-                If (Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.OnlineApplication) Then
+                If (WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.OnlineApplication) Then
                     If Not IsViewOnly AndAlso Not mParticipant.Certification Is Nothing Then
                         uccActualDeliveryDate.Enabled = True
 
@@ -151,7 +151,7 @@ Partial Public Class ctlHealthInformation
                 End If
 
                 ' SPIRIT - 157, 158, 159, 160
-                If (Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.WarehouseApplication OrElse Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.TransferApplication) OrElse (Not mParticipant.Certification Is Nothing AndAlso mParticipant.Certification.IsPending AndAlso IsViewOnly) Then
+                If (WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.WarehouseApplication OrElse WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.TransferApplication) OrElse (Not mParticipant.Certification Is Nothing AndAlso mParticipant.Certification.IsPending AndAlso IsViewOnly) Then
                     chkRequiresFoodPkg3.Enabled = False
                     uccFoodPkg3Verified.Enabled = False
                     uccActualDeliveryDate.Enabled = False
@@ -181,14 +181,14 @@ Partial Public Class ctlHealthInformation
         ElseIf mWicStatusCode = Enums.WicStatusCode.Child OrElse _
             mWicStatusCode = Enums.WicStatusCode.Infant Then
 
-            If Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.OnlineApplication Then
+            If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.OnlineApplication Then
                 If Not IsViewOnly Then
                     chkRequiresFoodPkg3Child.Enabled = True
                     uccFoodPkg3VerifiedChild.Enabled = chkRequiresFoodPkg3Child.Checked
                 End If
             End If
 
-            If (Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.WarehouseApplication OrElse Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.TransferApplication) OrElse (Not mParticipant.Certification Is Nothing AndAlso mParticipant.Certification.IsPending AndAlso IsViewOnly) Then ' SPIRIT - 161
+            If (WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.WarehouseApplication OrElse WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.TransferApplication) OrElse (Not mParticipant.Certification Is Nothing AndAlso mParticipant.Certification.IsPending AndAlso IsViewOnly) Then ' SPIRIT - 161
                 chkRequiresFoodPkg3Child.Enabled = False
                 uccFoodPkg3VerifiedChild.Enabled = False
             End If
@@ -218,7 +218,7 @@ Partial Public Class ctlHealthInformation
         chkCurrentlyBFInfantPregnancy.Enabled = False
         chkCurrentlyBFChildPregnancy.Enabled = False
 
-        If Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.OnlineApplication AndAlso Not mParticipant.Certification Is Nothing Then
+        If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.OnlineApplication AndAlso Not mParticipant.Certification Is Nothing Then
 
             If (mParticipant.Certification.IsValid AndAlso _
                     (mParticipant.MidCertificationAssessment Is Nothing OrElse mParticipant.MidCertificationAssessment.IsValid)) _
@@ -334,7 +334,7 @@ Partial Public Class ctlHealthInformation
         Dim AgeAtConception As Integer
         If Not (uccLMPStartDate.Value Is System.DBNull.Value OrElse uccLMPStartDate.Value Is Nothing) Then
             If uccLMPStartDate.Value > DateTime.MinValue Then
-                AgeAtConception = Utilities.GetAgeInYears(mParticipant.Member.DateOfBirth, CType(uccLMPStartDate.Value, Date))
+                AgeAtConception = WIC.Common.Utilities.GetAgeInYears(mParticipant.Member.DateOfBirth, CType(uccLMPStartDate.Value, Date))
                 lblAgeAtConceptionValue.Text = AgeAtConception & " Years"
                 ' BMI uses age in months at the LMP date, so it is recomputed whenever the age
                 ' changes.
@@ -551,7 +551,7 @@ Partial Public Class ctlHealthInformation
 
     Private Function DateBreastfeedingVerifiedEnabled() As Boolean 'Added on 3/24/2008 to handle a new business rule, productivity case 7013
         ' In warehouse mode inside the participant folder the date is never editable.
-        If Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.WarehouseApplication AndAlso Mode = ModeEnum.ParticipantFolder Then
+        If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.WarehouseApplication AndAlso Mode = ModeEnum.ParticipantFolder Then
             Return False
         End If
         ' Otherwise it becomes editable only once a breastfeeding control differs from the value

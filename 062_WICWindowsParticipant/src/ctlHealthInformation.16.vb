@@ -533,7 +533,7 @@ Partial Public Class ctlHealthInformation
         If Not mParticipant.Child Is Nothing Then
             If Not mParticipant.Child.MotherStateWicId = "" Then
 
-                Dim infants As New PostPartumInfants
+                Dim infants As New WIC.Participant.PostPartumInfants
                 ' A missing or empty infant list leaves the result True and asks nothing.
                 infants = ServiceAgents.Instance.ParticipantServicesAgent.GetPostpartumInfants(0, mParticipant.Child.MotherStateWicId, "")
 
@@ -546,7 +546,7 @@ Partial Public Class ctlHealthInformation
                     ' so the day of the month never reaches MonthDiff.
                     Dim currentMonth As Date = New Date(Year(Today), Month(Today), 1)
                     ' Check if the mother's linked infant is currently breastfeeding.
-                    For Each infant As PostPartumInfant In infants
+                    For Each infant As WIC.Participant.PostPartumInfant In infants
 
                         If infant.StateWicId = mParticipant.StateWicId Then
                             'Mom is infant
@@ -563,7 +563,7 @@ Partial Public Class ctlHealthInformation
                         ElseIf infant.StateWicId <> "" Then
                             ' Get linked participants information.
                             Dim linkedParticipant As Member = ServiceAgents.Instance.ParticipantServicesAgent.GetMember(infant.StateWicId)
-                            Dim linkedParticipantCertification As Certification = ServiceAgents.Instance.ParticipantServicesAgent.GetCertification(linkedParticipant.CertificationId)
+                            Dim linkedParticipantCertification As WIC.Participant.Certification = ServiceAgents.Instance.ParticipantServicesAgent.GetCertification(linkedParticipant.CertificationId)
                             ' An infant whose certification exists but is not valid is
                             ' skipped. A missing certification is treated like a valid one and
                             ' the infant is still checked.
@@ -604,7 +604,7 @@ Partial Public Class ctlHealthInformation
                     If Not failedEligibility Then
                         Dim mothersInfo As Member = ServiceAgents.Instance.ParticipantServicesAgent.GetMember(mParticipant.Child.MotherStateWicId)
                         If mothersInfo.CertificationId <> 0 Then
-                            Dim mothersCertification As Certification = ServiceAgents.Instance.ParticipantServicesAgent.GetCertification(mothersInfo.CertificationId)
+                            Dim mothersCertification As WIC.Participant.Certification = ServiceAgents.Instance.ParticipantServicesAgent.GetCertification(mothersInfo.CertificationId)
                             ' If the mother's certification is not valid, no need to check for eligibility.
                             If mothersCertification.IsValid AndAlso mothersCertification.WicStatusCode = WIC.Common.Enums.WicStatusCode.BreastFeeding Then
 

@@ -86,16 +86,16 @@ Partial Public Class ctlHealthInformation
             If radEverBreastFedYes.Checked _
                     AndAlso radEverBreastFedYes.Enabled Then
                 uccBreastfeedStartDate.Enabled = True
-                uccBreastfeedEndDate.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+                uccBreastfeedEndDate.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                      AndAlso Me.Mode = ModeEnum.ParticipantFolder)
-                uccDateBreastfeedingVerified.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+                uccDateBreastfeedingVerified.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                     AndAlso Me.Mode = ModeEnum.ParticipantFolder)
                 ' The stop reasons apply only when the child is no longer breastfeeding and
                 ' not breastfeeding beyond one year. They are locked in ClientServer mode in
                 ' the participant folder.
                 lstBreastfeedReasonsStopped.Enabled = (chkBreastfeedingNow.Checked _
                                                         OrElse chkBFBeyondOneYear.Checked _
-                                                        OrElse (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+                                                        OrElse (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                                 AndAlso Me.Mode = ModeEnum.ParticipantFolder)) = False
 
             ElseIf radEverBreastFedNo.Checked AndAlso radEverBreastFedYes.Enabled _
@@ -116,7 +116,7 @@ Partial Public Class ctlHealthInformation
                 lstBreastfeedReasonsStopped.Enabled = False
             End If
 
-            uccDateSolidsWereIntroduced.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+            uccDateSolidsWereIntroduced.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                         AndAlso Me.Mode = ModeEnum.ParticipantFolder)
             SetEverBreastfedTab()
             ' The guided script judges age against today, not the certification date. For
@@ -162,18 +162,18 @@ Partial Public Class ctlHealthInformation
                             ' This is locked in both ClientServer and ClientLocal modes when
                             ' in the participant folder. The date fields above are locked only
                             ' for ClientServer.
-                            chkBreastfeedingNow.Enabled = (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) Or _
-                                                            Utilities.ApplicationMode = CType(ApplicationModeType.ClientLocal, Utilities.ApplicationModeType)) = False _
+                            chkBreastfeedingNow.Enabled = (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) Or _
+                                                            WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientLocal, WIC.Common.Utilities.ApplicationModeType)) = False _
                                                             OrElse Me.Mode <> ModeEnum.ParticipantFolder
 
                             If chkBreastfeedingNow.Checked Then
-                                cboBreastfeedamount.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+                                cboBreastfeedamount.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                                 AndAlso Me.Mode = ModeEnum.ParticipantFolder)
                             Else
                                 If Not chkBFBeyondOneYear.Checked Then
-                                    lstBreastfeedReasonsStopped.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+                                    lstBreastfeedReasonsStopped.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                                         AndAlso Me.Mode = ModeEnum.ParticipantFolder)
-                                    uccBreastfeedEndDate.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+                                    uccBreastfeedEndDate.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                                     AndAlso Me.Mode = ModeEnum.ParticipantFolder)
                                 End If
                             End If
@@ -188,8 +188,8 @@ Partial Public Class ctlHealthInformation
                         ' breastfeeding now was enabled.
                         If mParticipant.Member.DateOfBirth.AddYears(1) > mParticipant.Certification.EffectiveDate AndAlso mParticipant.Member.DateOfBirth.AddMonths(13) > Date.Now Then
                         Else
-                            chkBFBeyondOneYear.Enabled = (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) Or _
-                                                       Utilities.ApplicationMode = CType(ApplicationModeType.ClientLocal, Utilities.ApplicationModeType)) = False _
+                            chkBFBeyondOneYear.Enabled = (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) Or _
+                                                       WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientLocal, WIC.Common.Utilities.ApplicationModeType)) = False _
                                    OrElse Me.Mode <> ModeEnum.ParticipantFolder
                         End If
                     End If
@@ -264,8 +264,8 @@ Partial Public Class ctlHealthInformation
 
                     'Should Combobox be enabled?
                     If radEverBreastFedYes.Checked Then
-                        cboBreastfeedamount.Enabled = (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) Or _
-                                                Utilities.ApplicationMode = CType(ApplicationModeType.ClientLocal, Utilities.ApplicationModeType)) = False _
+                        cboBreastfeedamount.Enabled = (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) Or _
+                                                WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientLocal, WIC.Common.Utilities.ApplicationModeType)) = False _
                         OrElse Me.Mode <> ModeEnum.ParticipantFolder
                     End If
 
@@ -292,11 +292,11 @@ Partial Public Class ctlHealthInformation
                     cboBreastfeedamount.SelectedValue = "4"
                     cboBreastfeedamount.Enabled = False
                     If radEverBreastFedYes.Checked AndAlso Not chkBFBeyondOneYear.Checked Then
-                        lstBreastfeedReasonsStopped.Enabled = (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) Or _
-                                                                Utilities.ApplicationMode = CType(ApplicationModeType.ClientLocal, Utilities.ApplicationModeType)) = False _
+                        lstBreastfeedReasonsStopped.Enabled = (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) Or _
+                                                                WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientLocal, WIC.Common.Utilities.ApplicationModeType)) = False _
                                                                 OrElse Me.Mode <> ModeEnum.ParticipantFolder
-                        uccBreastfeedEndDate.Enabled = (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) Or _
-                                                            Utilities.ApplicationMode = CType(ApplicationModeType.ClientLocal, Utilities.ApplicationModeType)) = False _
+                        uccBreastfeedEndDate.Enabled = (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) Or _
+                                                            WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientLocal, WIC.Common.Utilities.ApplicationModeType)) = False _
                                                             OrElse Me.Mode <> ModeEnum.ParticipantFolder
                     End If
 
@@ -340,15 +340,15 @@ Partial Public Class ctlHealthInformation
             Else
                 uccBreastfeedStartDate.Enabled = False
             End If
-            uccDateSolidsWereIntroduced.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+            uccDateSolidsWereIntroduced.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                         AndAlso Me.Mode = ModeEnum.ParticipantFolder)
-            uccDateSupplementalFeedingBegan.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+            uccDateSupplementalFeedingBegan.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                             AndAlso Me.Mode = ModeEnum.ParticipantFolder)
 
             If ((chkBreastfeedingNow.Checked = False) AndAlso (radEverBreastFedYes.Checked = True) AndAlso (chkBFBeyondOneYear.Checked = False)) Then
 
                 lstBreastfeedReasonsStopped.Enabled = True
-                uccBreastfeedEndDate.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+                uccBreastfeedEndDate.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                     AndAlso Me.Mode = ModeEnum.ParticipantFolder)
                 uccBreastfeedEndDate.Value = System.DBNull.Value
                 uccBreastfeedStartDate.Enabled = True
@@ -441,9 +441,9 @@ Partial Public Class ctlHealthInformation
 
             End If
 
-            uccDateSolidsWereIntroduced.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+            uccDateSolidsWereIntroduced.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                         AndAlso Me.Mode = ModeEnum.ParticipantFolder)
-            uccDateSupplementalFeedingBegan.Enabled = Not (Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, Utilities.ApplicationModeType) _
+            uccDateSupplementalFeedingBegan.Enabled = Not (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                             AndAlso Me.Mode = ModeEnum.ParticipantFolder)
 
             chkRequiresFoodPkg3Child.Enabled = True

@@ -59,7 +59,7 @@ Partial Public Class ctlHealthInformation
                         CType(uccMotherBirthDate, UltraCalendarCombo).Value = .DateOfBirth
                         mParticipant.Child.MotherStateWicId = .StateWicId
                         mem = New Member
-                        mem = ParticipantServicesAgent.GetMember(.StateWicId)
+                        mem = Instance.ParticipantServicesAgent().GetMember(.StateWicId)
 
                         sb = New System.Text.StringBuilder
                         With sb
@@ -78,7 +78,7 @@ Partial Public Class ctlHealthInformation
 
                         infantsBornFromThisPregnency = New PostPartumInfants
                         ' The infants are fetched under the mother's ID, not this child's.
-                        infantsBornFromThisPregnency = ParticipantServicesAgent.GetPostpartumInfants(0, .StateWicId, "")
+                        infantsBornFromThisPregnency = Instance.ParticipantServicesAgent().GetPostpartumInfants(0, .StateWicId, "")
 
                         'Need to get the ActualDelivery date First from PP Object and 
                         'Date of Birth from Parent
@@ -102,7 +102,7 @@ Partial Public Class ctlHealthInformation
                             Dim parti As New WIC.Participant.Participant
 
                             If mParticipant.Child.MotherStateWicId <> "" Then
-                                parti = ParticipantServicesAgent.GetParticipant(mParticipant.Child.MotherStateWicId)
+                                parti = Instance.ParticipantServicesAgent().GetParticipant(mParticipant.Child.MotherStateWicId)
 
                                 If IsNothing(parti.Postpartum) = False Then
                                     For Each infant In infantsBornFromThisPregnency
@@ -456,9 +456,6 @@ Partial Public Class ctlHealthInformation
         End If
     End Sub
 
-    Private Sub umeWeightGained_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles umeWeightGained.TextChanged
-
-    End Sub
 
     ''' <summary>
     ''' Opens the infant list for this pregnancy, then refreshes the host window's folder menus.

@@ -393,7 +393,7 @@ Partial Public Class ctlHealthInformation
         Me.ucboHouseholdSmokingPregnancy.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboHouseholdSmokingPregnancy.Location = New System.Drawing.Point(205, 90)
         Me.ucboHouseholdSmokingPregnancy.Name = "ucboHouseholdSmokingPregnancy"
-        Me.ucboHouseholdSmokingPregnancy.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboHouseholdSmokingPregnancy.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboHouseholdSmokingPregnancy.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboHouseholdSmokingPregnancy.Size = New System.Drawing.Size(76, 21)
         Me.ucboHouseholdSmokingPregnancy.TabIndex = 24

@@ -359,7 +359,7 @@ Partial Public Class ctlHealthInformation
         Me.ucboHouseholdSmokingPostpartum.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboHouseholdSmokingPostpartum.Location = New System.Drawing.Point(203, 91)
         Me.ucboHouseholdSmokingPostpartum.Name = "ucboHouseholdSmokingPostpartum"
-        Me.ucboHouseholdSmokingPostpartum.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboHouseholdSmokingPostpartum.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboHouseholdSmokingPostpartum.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboHouseholdSmokingPostpartum.Size = New System.Drawing.Size(76, 21)
         Me.ucboHouseholdSmokingPostpartum.TabIndex = 26

@@ -52,7 +52,7 @@ Partial Public Class ctlHealthInformation
         Me.ucboHouseholdSmokingChild.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboHouseholdSmokingChild.Location = New System.Drawing.Point(110, 15)
         Me.ucboHouseholdSmokingChild.Name = "ucboHouseholdSmokingChild"
-        Me.ucboHouseholdSmokingChild.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboHouseholdSmokingChild.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboHouseholdSmokingChild.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboHouseholdSmokingChild.Size = New System.Drawing.Size(74, 21)
         Me.ucboHouseholdSmokingChild.TabIndex = 13
@@ -71,7 +71,7 @@ Partial Public Class ctlHealthInformation
         Me.ucboTVVideoViewing.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboTVVideoViewing.Location = New System.Drawing.Point(284, 15)
         Me.ucboTVVideoViewing.Name = "ucboTVVideoViewing"
-        Me.ucboTVVideoViewing.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboTVVideoViewing.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboTVVideoViewing.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboTVVideoViewing.Size = New System.Drawing.Size(118, 21)
         Me.ucboTVVideoViewing.TabIndex = 14

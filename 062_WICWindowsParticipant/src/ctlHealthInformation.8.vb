@@ -57,8 +57,8 @@ Partial Public Class ctlHealthInformation
                     Me.mWicStatus = Me.mParticipant.Member.WicStatusCode
                 End If
 
-                If Me.mWicStatusCode = Common.Enums.WicStatusCode.Child OrElse _
-                   Me.mWicStatusCode = Common.Enums.WicStatusCode.Infant Then
+                If Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.Child OrElse _
+                   Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.Infant Then
 
                     Me.pnlChild.Visible = True
                     Me.pnlWomen.Visible = False
@@ -88,25 +88,25 @@ Partial Public Class ctlHealthInformation
                                     ' date with age now, measured in 13 months, not 12.
                                     If mParticipant.Member.DateOfBirth.AddYears(1) > mParticipant.Certification.EffectiveDate Then ' and < 1 year
                                         If mParticipant.Member.DateOfBirth.AddMonths(13) > Now Then
-                                            Me.chkBreastfeedingNow.Enabled = Not (Utilities.ApplicationMode = ApplicationModeType.ReadOnlyDemo Or Utilities.ApplicationMode = ApplicationModeType.ReadOnlyOnline)
+                                            Me.chkBreastfeedingNow.Enabled = Not (WIC.Common.Utilities.ApplicationMode = ApplicationModeType.ReadOnlyDemo Or WIC.Common.Utilities.ApplicationMode = ApplicationModeType.ReadOnlyOnline)
                                             Me.chkBFBeyondOneYear.Enabled = False
                                             Exit Try
                                         End If
                                     End If
                                     If mParticipant.Member.DateOfBirth.AddYears(1) > mParticipant.Certification.EffectiveDate Then ' > 1 year
                                         If mParticipant.Member.DateOfBirth.AddMonths(13) <= Now Then
-                                            Me.chkBFBeyondOneYear.Enabled = Not (Utilities.ApplicationMode = ApplicationModeType.ReadOnlyDemo Or Utilities.ApplicationMode = ApplicationModeType.ReadOnlyOnline)
+                                            Me.chkBFBeyondOneYear.Enabled = Not (WIC.Common.Utilities.ApplicationMode = ApplicationModeType.ReadOnlyDemo Or WIC.Common.Utilities.ApplicationMode = ApplicationModeType.ReadOnlyOnline)
                                             ' When already checked, the box stays editable so it
                                             ' can be cleared. When unchecked, it cannot be newly
                                             ' set.
                                             If Me.chkBreastfeedingNow.Checked = False Then Me.chkBreastfeedingNow.Enabled = False
-                                            If Me.chkBreastfeedingNow.Checked = True Then Me.chkBreastfeedingNow.Enabled = Not (Utilities.ApplicationMode = ApplicationModeType.ReadOnlyDemo Or Utilities.ApplicationMode = ApplicationModeType.ReadOnlyOnline)
+                                            If Me.chkBreastfeedingNow.Checked = True Then Me.chkBreastfeedingNow.Enabled = Not (WIC.Common.Utilities.ApplicationMode = ApplicationModeType.ReadOnlyDemo Or WIC.Common.Utilities.ApplicationMode = ApplicationModeType.ReadOnlyOnline)
                                             Exit Try
                                         End If
                                     End If
                                     If mParticipant.Member.DateOfBirth.AddYears(1) <= mParticipant.Certification.EffectiveDate Then ' this comes from SOWs
                                         Me.chkBreastfeedingNow.Enabled = False
-                                        Me.chkBFBeyondOneYear.Enabled = Not (Utilities.ApplicationMode = ApplicationModeType.ReadOnlyDemo Or Utilities.ApplicationMode = ApplicationModeType.ReadOnlyOnline)
+                                        Me.chkBFBeyondOneYear.Enabled = Not (WIC.Common.Utilities.ApplicationMode = ApplicationModeType.ReadOnlyDemo Or WIC.Common.Utilities.ApplicationMode = ApplicationModeType.ReadOnlyOnline)
                                     End If
                                 End If
                             Else
@@ -160,9 +160,9 @@ Partial Public Class ctlHealthInformation
                     InitCboBFAmount = cboBreastfeedamount.Text
 
 
-                ElseIf Me.mWicStatusCode = Common.Enums.WicStatusCode.Pregnant OrElse _
-                       ((Me.mWicStatusCode = Common.Enums.WicStatusCode.NonBreastFeeding OrElse _
-                        Me.mWicStatusCode = Common.Enums.WicStatusCode.BreastFeeding) AndAlso _
+                ElseIf Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.Pregnant OrElse _
+                       ((Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.NonBreastFeeding OrElse _
+                        Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.BreastFeeding) AndAlso _
                         Not Me.mParticipant.Pregnancy Is Nothing) Then
 
                     ' This block also runs for a breastfeeding or non-breastfeeding woman who
@@ -198,15 +198,15 @@ Partial Public Class ctlHealthInformation
                         Me.chkHistoryOfPreeclampsiaP.Enabled = False
                     End If
 
-                    If Me.mWicStatusCode = Common.Enums.WicStatusCode.Pregnant Then
+                    If Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.Pregnant Then
                         utabHealthInformation.SelectedTab = utpPregnancyInformation.Tab
                     End If
 
                 End If
                 ' Because this is a separate If, it runs after the pregnancy block for
                 ' postpartum statuses. Its settings and tab selection come last.
-                If Me.mWicStatusCode = Common.Enums.WicStatusCode.NonBreastFeeding OrElse _
-                       Me.mWicStatusCode = Common.Enums.WicStatusCode.BreastFeeding Then
+                If Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.NonBreastFeeding OrElse _
+                       Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.BreastFeeding Then
                     Me.InitializePostpartumInfoControls()
                     Me.pnlWomen.Visible = True
                     Me.pnlChild.Visible = False
@@ -221,8 +221,8 @@ Partial Public Class ctlHealthInformation
                     ' This repeats the enclosing test, so it is always true here. The
                     ' postpartum tab therefore ends selected whenever this block runs. The
                     ' pregnancy tab stays selected only for Pregnant.
-                    If Me.mWicStatusCode = Common.Enums.WicStatusCode.BreastFeeding OrElse _
-                       Me.mWicStatusCode = Common.Enums.WicStatusCode.NonBreastFeeding Then
+                    If Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.BreastFeeding OrElse _
+                       Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.NonBreastFeeding Then
 
                         utabHealthInformation.SelectedTab = utpPostpartumInformation.Tab
                     End If
@@ -244,7 +244,7 @@ Partial Public Class ctlHealthInformation
 
                     ' Outside Online mode this branch leaves both dates as they were. The Else
                     ' below disables them only when neither condition holds.
-                    If Utilities.ApplicationMode = ApplicationModeType.Online Then
+                    If WIC.Common.Utilities.ApplicationMode = ApplicationModeType.Online Then
                         uccExpectedDeliveryDate.Enabled = True
                         uccLMPStartDate.Enabled = True
                     End If
@@ -257,13 +257,13 @@ Partial Public Class ctlHealthInformation
 
                     Me.umePrePregnancyHeight.Enabled = True
 
-                ElseIf Me.mWicStatusCode = Common.Enums.WicStatusCode.Pregnant Then
+                ElseIf Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.Pregnant Then
 
                     If Not mParticipant.Pregnancy Is Nothing Then
                         ' Val gives 0 for an empty, non-numeric or zero height. Example: "64"
                         ' gives 64 and keeps the field locked; "" gives 0 and, when Online
                         ' with no pending certification, makes it editable.
-                        If (Val(mParticipant.Pregnancy.PrePregnancyHeight) = 0 AndAlso Utilities.ApplicationMode = ApplicationModeType.Online) AndAlso _
+                        If (Val(mParticipant.Pregnancy.PrePregnancyHeight) = 0 AndAlso WIC.Common.Utilities.ApplicationMode = ApplicationModeType.Online) AndAlso _
                             (mParticipant.Certification Is Nothing OrElse _
                            Not mParticipant.Certification.IsPending) Then
                             umePrePregnancyHeight.Enabled = True
@@ -275,7 +275,7 @@ Partial Public Class ctlHealthInformation
                 ElseIf Not Me.IsViewOnly Then
                     ' There is no Else here, so when these tests fail the height keeps the
                     ' state set earlier.
-                    If mParticipant.Pregnancy IsNot Nothing AndAlso Utilities.ApplicationMode = ApplicationModeType.Online Then
+                    If mParticipant.Pregnancy IsNot Nothing AndAlso WIC.Common.Utilities.ApplicationMode = ApplicationModeType.Online Then
                         If mParticipant.Certification Is Nothing OrElse _
                            Not mParticipant.Certification.IsPending Then
 
@@ -288,7 +288,7 @@ Partial Public Class ctlHealthInformation
 
                 ' This overrides the block above for non-pregnant statuses. That block's Not
                 ' IsViewOnly arm could have enabled both date fields in Online mode.
-                If Me.mWicStatusCode <> Common.Enums.WicStatusCode.Pregnant Then
+                If Me.mWicStatusCode <> WIC.Common.Enums.WicStatusCode.Pregnant Then
                     uccExpectedDeliveryDate.Enabled = False
                     uccLMPStartDate.Enabled = False
                 End If
@@ -296,8 +296,8 @@ Partial Public Class ctlHealthInformation
                 'disallow selecting these 2 checkboxes in offline mode; 
                 'they where disabled in the InitializePostpartum and 
                 'the InitializeChildInfocontrols functions.
-                If Utilities.ApplicationMode = ApplicationModeType.ReadOnlyDemo _
-                   Or Utilities.ApplicationMode = ApplicationModeType.ReadOnlyOnline Then
+                If WIC.Common.Utilities.ApplicationMode = ApplicationModeType.ReadOnlyDemo _
+                   Or WIC.Common.Utilities.ApplicationMode = ApplicationModeType.ReadOnlyOnline Then
                     Me.chkLiveBirth18Months.Enabled = False
                     Me.chkLiveBirth18MonthsPreg.Enabled = False
                 Else
@@ -427,19 +427,19 @@ Partial Public Class ctlHealthInformation
 
         ' Statuses not listed here set the navigator but no keyword.
         Select Case Me.mWicStatusCode
-            Case Common.Enums.WicStatusCode.Child, Common.Enums.WicStatusCode.Infant
+            Case WIC.Common.Enums.WicStatusCode.Child, WIC.Common.Enums.WicStatusCode.Infant
                 If mParticipant.Member.InvokedByCGS Then
                     HelpProvider1.SetHelpKeyword(Me.ParentForm, "7005")
                 Else
                     HelpProvider1.SetHelpKeyword(Me.ParentForm, "7004")
                 End If
-            Case Common.Enums.WicStatusCode.Pregnant
+            Case WIC.Common.Enums.WicStatusCode.Pregnant
                 If mParticipant.Member.InvokedByCGS Then
                     HelpProvider1.SetHelpKeyword(Me.ParentForm, "7002")
                 Else
                     HelpProvider1.SetHelpKeyword(Me.ParentForm, "7000")
                 End If
-            Case Common.Enums.WicStatusCode.BreastFeeding, Common.Enums.WicStatusCode.NonBreastFeeding
+            Case WIC.Common.Enums.WicStatusCode.BreastFeeding, WIC.Common.Enums.WicStatusCode.NonBreastFeeding
                 If mParticipant.Member.InvokedByCGS Then
                     HelpProvider1.SetHelpKeyword(Me.ParentForm, "7003")
                 Else
@@ -450,7 +450,7 @@ Partial Public Class ctlHealthInformation
 
     Private Sub ModifyPregnancyInfoControlsForCertGuidedScript()
 
-        If Me.mWicStatusCode = Common.Enums.WicStatusCode.Pregnant Then
+        If Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.Pregnant Then
             uccExpectedDeliveryDate.Enabled = True
             uccLMPStartDate.Enabled = True
 
@@ -521,7 +521,7 @@ Partial Public Class ctlHealthInformation
     ''' statuses go to the Online test.
     ''' </summary>
     Private Sub ModifyPregnancyInfoControlsForParticipantFolder()
-        If Me.mWicStatusCode = Common.Enums.WicStatusCode.Pregnant AndAlso _
+        If Me.mWicStatusCode = WIC.Common.Enums.WicStatusCode.Pregnant AndAlso _
            (Not Me.mParticipant.Member.PendingCertificationId = Nothing OrElse _
             Me.mParticipant.Pregnancy Is Nothing) Then
             uccExpectedDeliveryDate.Enabled = False
@@ -531,7 +531,7 @@ Partial Public Class ctlHealthInformation
             Me.chkRequiresFoodPkg3Pregnancy.Enabled = False
             Me.chkHasNotYetReceivedPrenatalCare.Enabled = False
             Me.umeDatePrenatalCareBegan.Enabled = False
-        ElseIf Utilities.ApplicationMode = ApplicationModeType.Online AndAlso _
+        ElseIf WIC.Common.Utilities.ApplicationMode = ApplicationModeType.Online AndAlso _
                (Me.mParticipant.Certification Is Nothing OrElse _
                 Not Me.mParticipant.Certification.IsPending) Then
             Me.uccExpectedDeliveryDate.Enabled = True
@@ -570,7 +570,7 @@ Partial Public Class ctlHealthInformation
             ' final state even where that branch disabled the fields. They test
             ' Certification.IsPending, while the branch tests PendingCertificationId. Only an
             ' empty box or the exact text "0" counts as unrecorded.
-            If Utilities.ApplicationMode = ApplicationModeType.Online AndAlso _
+            If WIC.Common.Utilities.ApplicationMode = ApplicationModeType.Online AndAlso _
                (Me.mParticipant.Certification Is Nothing OrElse _
                 Not Me.mParticipant.Certification.IsPending) Then
                 Me.umePrePregnancyWeight.Enabled = True
@@ -584,7 +584,7 @@ Partial Public Class ctlHealthInformation
         If Me.umePrePregnancyHeight.Text = "0" OrElse _
            Me.umePrePregnancyHeight.Text.Length = 0 Then
 
-            If Utilities.ApplicationMode = ApplicationModeType.Online AndAlso _
+            If WIC.Common.Utilities.ApplicationMode = ApplicationModeType.Online AndAlso _
                (Me.mParticipant.Certification Is Nothing OrElse _
                 Not Me.mParticipant.Certification.IsPending) Then
                 Me.umePrePregnancyHeight.Enabled = True

@@ -75,11 +75,11 @@ Public Class ctlInterviewAgencyQuestionSearch
 
         ctlEffectiveDate.ClearHalo()
         ctlEndDate.ClearHalo()
-        Utilities.ResetComboBox(cboWICStatus)
-        Utilities.ResetComboBox(cboAgeCategory)
-        Utilities.ResetComboBox(cboBreastfeedingAmount1)
-        Utilities.ResetComboBox(cboBreastfeedingAmount2)
-        Utilities.ResetListBox(lstQuestionType)
+        WIC.Common.Utilities.ResetComboBox(cboWICStatus)
+        WIC.Common.Utilities.ResetComboBox(cboAgeCategory)
+        WIC.Common.Utilities.ResetComboBox(cboBreastfeedingAmount1)
+        WIC.Common.Utilities.ResetComboBox(cboBreastfeedingAmount2)
+        WIC.Common.Utilities.ResetListBox(lstQuestionType)
         txtName.Text = String.Empty
         txtQuestion.Text = String.Empty
         txtQuestionID.Text = String.Empty
@@ -100,7 +100,7 @@ Public Class ctlInterviewAgencyQuestionSearch
             MyBase.OnLoad(e)
             ' Event wiring and cache loads are skipped in the designer, so design-time hosting
             ' does not need the reference cache.
-            If (Not Utilities.DesignMode(Me)) Then
+            If (Not WIC.Common.Utilities.DesignMode(Me)) Then
                 AddHandler cboWICStatus.SelectedIndexChanged, AddressOf cboWICStatus_SelectedIndexChanged
                 AddHandler cboAgeCategory.SelectedIndexChanged, AddressOf cboAgeCategory_SelectedIndexChanged
                 AddHandler cboBreastfeedingAmount1.SelectedIndexChanged, AddressOf cboBreastfeedingAmount1_SelectedIndexChanged
@@ -261,9 +261,9 @@ Public Class ctlInterviewAgencyQuestionSearch
                             cboBreastfeedingAmount1.Enabled = cboBreastfeedingAmount1.Items.Count > 0
                         End Try
                     Else
-                        Utilities.ResetComboBox(cboAgeCategory)
+                        WIC.Common.Utilities.ResetComboBox(cboAgeCategory)
                         cboAgeCategory.Enabled = False
-                        Utilities.ResetComboBox(cboBreastfeedingAmount1)
+                        WIC.Common.Utilities.ResetComboBox(cboBreastfeedingAmount1)
                         cboBreastfeedingAmount1.Enabled = False
                     End If
             End Select

@@ -215,9 +215,9 @@ Public Class ctlNutritionContact
         Me.Cursor = Cursors.WaitCursor
 
         Dim oTopicList As DictionaryListItems
-        Dim oEducationContact As EducationContact
+        Dim oEducationContact As WIC.Participant.EducationContact
         Dim oEducationContactItems As EducationContactItems
-        Dim oEducationContacts As EducationContacts
+        Dim oEducationContacts As WIC.Participant.EducationContacts
         Dim oGoalContacts As GoalContacts
         Dim oGoalTopicList As DictionaryListItems
         Dim sDateLog As System.Text.StringBuilder
@@ -794,7 +794,7 @@ Public Class ctlNutritionContact
                 ElseIf mContactMethod.StartsWith(Individual) Or mContactMethod.StartsWith(GroupEducation) Then
                     sMessage = DeleteReferralMessage
                     sTitle = MessageBoxCaption
-                    If CDate(CType(mSelectedContact, EducationContact).CertStartDate) <> #12:00:00 AM# And IsViewOnly() = True Then
+                    If CDate(CType(mSelectedContact, WIC.Participant.EducationContact).CertStartDate) <> #12:00:00 AM# And IsViewOnly() = True Then
                         MsgBox("The contact selected was entered as part of a certification and cannot be deleted.", _
                                MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, _
                                MessageBoxCaption)
@@ -849,8 +849,8 @@ Public Class ctlNutritionContact
 
                         ' The service delete runs before the local Remove. If the call throws, the
                         ' entry stays in the local list and the handler reports the error.
-                        Instance.ParticipantServicesAgent().DeleteEducationContact(CType(mSelectedContact, EducationContact))
-                        Me.Participant.EducationContacts.Remove(CType(mSelectedContact, EducationContact))
+                        Instance.ParticipantServicesAgent().DeleteEducationContact(CType(mSelectedContact, WIC.Participant.EducationContact))
+                        Me.Participant.EducationContacts.Remove(CType(mSelectedContact, WIC.Participant.EducationContact))
                         Me.Participant() = Me.Participant()
                         Me.Refresh()
                         RestoreNodeStates(False)
@@ -1023,7 +1023,7 @@ Public Class ctlNutritionContact
                         .Mode = frmEducationContact.ModeEnum.etEdit
                         .Participant = CType(Me.Participant, WIC.Participant.Participant)
                         .IsViewOnly = Me.IsViewOnly
-                        .SelectedContact = CType(mSelectedContact, EducationContact)
+                        .SelectedContact = CType(mSelectedContact, WIC.Participant.EducationContact)
                         .InvokedByCGS = Me.InvokedByCGS
 
 
@@ -1145,17 +1145,17 @@ Public Class ctlNutritionContact
             mContactMethod = oSelectedNode
 
             If mContactMethod.StartsWith(Individual) Then
-                dContactDateString = CType(CType(mEducationContactListItems("Individual"), EducationContacts)(oContactIndex).ContactDate, String)
-                dCertDateString = CType(CType(mEducationContactListItems("Individual"), EducationContacts)(oContactIndex).CertStartDate, String)
-                mSelectedContact = CType(mEducationContactListItems("Individual"), EducationContacts)(oContactIndex)
+                dContactDateString = CType(CType(mEducationContactListItems("Individual"), WIC.Participant.EducationContacts)(oContactIndex).ContactDate, String)
+                dCertDateString = CType(CType(mEducationContactListItems("Individual"), WIC.Participant.EducationContacts)(oContactIndex).CertStartDate, String)
+                mSelectedContact = CType(mEducationContactListItems("Individual"), WIC.Participant.EducationContacts)(oContactIndex)
 
-                dCreateDateString = CType(CType(mEducationContactListItems("Individual"), EducationContacts)(oContactIndex).CreateDate, String)
+                dCreateDateString = CType(CType(mEducationContactListItems("Individual"), WIC.Participant.EducationContacts)(oContactIndex).CreateDate, String)
             ElseIf mContactMethod.StartsWith(GroupEducation) Then
-                dContactDateString = CType(CType(mEducationContactListItems(Group), EducationContacts)(oContactIndex).ContactDate, String)
-                dCertDateString = CType(CType(mEducationContactListItems(Group), EducationContacts)(oContactIndex).CertStartDate, String)
-                mSelectedContact = CType(mEducationContactListItems(Group), EducationContacts)(oContactIndex)
+                dContactDateString = CType(CType(mEducationContactListItems(Group), WIC.Participant.EducationContacts)(oContactIndex).ContactDate, String)
+                dCertDateString = CType(CType(mEducationContactListItems(Group), WIC.Participant.EducationContacts)(oContactIndex).CertStartDate, String)
+                mSelectedContact = CType(mEducationContactListItems(Group), WIC.Participant.EducationContacts)(oContactIndex)
 
-                dCreateDateString = CType(CType(mEducationContactListItems(Group), EducationContacts)(oContactIndex).CreateDate, String)
+                dCreateDateString = CType(CType(mEducationContactListItems(Group), WIC.Participant.EducationContacts)(oContactIndex).CreateDate, String)
             ElseIf mContactMethod.StartsWith(GoalSetting) Then
                 dContactDateString = CType(CType(mEducationContactListItems(Goals), GoalContacts)(oContactIndex).ContactDate, String)
                 dCertDateString = CType(CType(mEducationContactListItems(Goals), GoalContacts)(oContactIndex).CertStartDate, String)

@@ -18,6 +18,8 @@ Public Class ctlParticipantControlBase
     Enum ModeEnum
         ParticipantFolder
         CertGuidedScript
+        Inquiry = ParticipantFolder
+        Certification = CertGuidedScript
     End Enum
 
 #End Region

@@ -240,7 +240,7 @@ Partial Public Class ctlQuestion
         Try
             MyBase.OnLoad(e)
 
-            If Utilities.DesignMode(Me) = False Then 'Be sure running outside the designer.
+            If WIC.Common.Utilities.DesignMode(Me) = False Then 'Be sure running outside the designer.
                 btnDelete.Enabled = False
                 ' This is the starting state before any answer is chosen. The selection handlers
                 ' then narrow it to whether the chosen answers need a comment.
@@ -368,17 +368,17 @@ Partial Public Class ctlQuestion
     ''' the base check runs.
     ''' </summary>
     Public Overrides Function HasChanges() As Boolean
-        If Me.Mode > BaseControlMode.View Then
-            Dim TextValue As String = Utilities.CleanString(String.Empty & Me.txtComment.Text)
-            Dim CommentTextValue As String = Utilities.CleanString(String.Empty & Me.CommentText)
+        If Me.Mode > WIC.Windows.Common.FormModeTypeEnum.fmtView Then
+            Dim TextValue As String = WIC.Common.Utilities.CleanString(String.Empty & Me.txtComment.Text)
+            Dim CommentTextValue As String = WIC.Common.Utilities.CleanString(String.Empty & Me.CommentText)
             ' Both sides pass through CleanString before StrComp. Differences that CleanString
             ' removes are ignored, while any case difference that remains counts as a change.
             If Me.txtComment.Visible = True AndAlso StrComp(TextValue, CommentTextValue) <> 0 Then
                 Return True
             End If
 
-            TextValue = Utilities.CleanString(String.Empty & Me.txtShortAnswer.Text)
-            Dim ShortAnswerTextValue As String = Utilities.CleanString(String.Empty & Me.ShortAnswerText)
+            TextValue = WIC.Common.Utilities.CleanString(String.Empty & Me.txtShortAnswer.Text)
+            Dim ShortAnswerTextValue As String = WIC.Common.Utilities.CleanString(String.Empty & Me.ShortAnswerText)
             If Me.txtShortAnswer.Visible = True AndAlso StrComp(TextValue, ShortAnswerTextValue) <> 0 Then
                 Return True
             End If
@@ -434,8 +434,8 @@ Partial Public Class ctlQuestion
     ''' once.
     ''' </summary>
     Public Sub SaveState()
-        CommentText = Utilities.CleanString(Me.txtComment.Text)
-        ShortAnswerText = Utilities.CleanString(Me.txtShortAnswer.Text)
+        CommentText = WIC.Common.Utilities.CleanString(Me.txtComment.Text)
+        ShortAnswerText = WIC.Common.Utilities.CleanString(Me.txtShortAnswer.Text)
         SelectedIndices.Clear()
         If Me.cboAnswer.Visible = True AndAlso Me.cboAnswer.SelectedIndex >= 0 Then
             SelectedIndices.Add(Me.cboAnswer.SelectedIndex)

@@ -104,8 +104,8 @@ Public Class ctlQuestionOptions
     Private Sub LoadData()
 
         ' Load the drop-down boxes from reference dictionary
-        ReferenceDictionary.WicStatus.Load(Me.cboWicStatus, Nothing)
-        ReferenceDictionary.QuestionType.Load(Me.cboQuestionType)
+        WIC.LocalCache.ReferenceDictionary.WicStatus.Load(Me.cboWicStatus, Nothing)
+        WIC.LocalCache.ReferenceDictionary.QuestionType.Load(Me.cboQuestionType)
 
         Try
             mLoading = True
@@ -383,7 +383,7 @@ Public Class ctlQuestionOptions
                                 setFromConfig = True
                             End If
 
-                            ReferenceDictionary.AgeCategory.Load(Me.cboAgeCategory, CStr(comboSender.SelectedValue), ageCategory, setFromConfig)
+                            WIC.LocalCache.ReferenceDictionary.AgeCategory.Load(Me.cboAgeCategory, CStr(comboSender.SelectedValue), ageCategory, setFromConfig)
                         Finally
                             ' This is in Finally so the enabled state is recomputed even when the
                             ' list load throws. Age category is editable only with items present,
@@ -395,7 +395,7 @@ Public Class ctlQuestionOptions
                                                             Package.CanEdit(Package.Question.CreateDate)
                         End Try
                         Try
-                            ReferenceDictionary.BreastfeedingAmount.Load(Me.cboAmountBreastfeeding, CStr(comboSender.SelectedValue), amountBreastfeeding)
+                            WIC.LocalCache.ReferenceDictionary.BreastfeedingAmount.Load(Me.cboAmountBreastfeeding, CStr(comboSender.SelectedValue), amountBreastfeeding)
                         Finally
 
                             Me.cboAmountBreastfeeding.Enabled = Me.Mode > Windows.Common.FormModeTypeEnum.View AndAlso _

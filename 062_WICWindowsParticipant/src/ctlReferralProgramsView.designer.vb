@@ -15,10 +15,10 @@ Partial Class ctlReferralProgramsView
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
-    Public WithEvents tvReferrals As WIC.Windows.Controls.Tree.ProgramsTreeView
+    Public WithEvents tvReferrals As ProgramsTreeView
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.tvReferrals = New WIC.Windows.Controls.Tree.ProgramsTreeView()
+        Me.tvReferrals = New ProgramsTreeView()
         Me.SuspendLayout()
         '
         'tvReferrals

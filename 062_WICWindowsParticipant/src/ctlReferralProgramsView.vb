@@ -62,7 +62,7 @@ Public Class ctlReferralProgramsView
         End Get
     End Property
 
-    Public ReadOnly Property SelectedNode() As WIC.Windows.Controls.Tree.ProgramTreeNode
+    Public ReadOnly Property SelectedNode() As ProgramTreeNode
         Get
             Return Me.tvReferrals.SelectedNode
         End Get

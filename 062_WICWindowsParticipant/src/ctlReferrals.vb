@@ -135,7 +135,7 @@ Public Class ctlReferrals
             If Not (allReferralItems Is Nothing) And allReferralItems.Count > 0 Then
 
                 'Limit the programs by agency (each user's location) 
-                If Utilities.ApplicationMode = Utilities.ApplicationModeType.CentralOffice Then
+                If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.CentralOffice Then
                     ' VB's And binds tighter than Or. An active program therefore passes when
                     ' it matches the user's agency and clinic, or is an agency-level program
                     ' of the user's agency, or is a state-level program.
@@ -339,7 +339,7 @@ Public Class ctlReferrals
             tvProgramReferrals.Enabled = isDisabled
 
             ' In Local and Mpp modes the tree stays enabled whatever the argument.
-            If Utilities.ApplicationMode = Utilities.ApplicationModeType.Local Or Utilities.ApplicationMode = Utilities.ApplicationModeType.Mpp Then
+            If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.Local Or WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.Mpp Then
                 tvProgramReferrals.Enabled = True
             End If
 
@@ -359,7 +359,7 @@ Public Class ctlReferrals
 
         ' Outside central office this list stays empty, though mAvailableReferralItems is
         ' still computed above.
-        If Utilities.ApplicationMode = Utilities.ApplicationModeType.CentralOffice Then
+        If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.CentralOffice Then
 
             'All programs are available for central office.
             mAvailableReferralItems.Sort("ProgramName", DataAccess.SortDirection.Ascending)
@@ -486,15 +486,15 @@ Public Class ctlReferrals
 
                     ' A level other than S, A or C leaves ProgramId and Statelocal at their
                     ' defaults.
-                    Select Case mAvailableReferralItems(index).ProgramLevel
+                    Select Case mAvailableReferralItems.Item(index).ProgramLevel
                         Case "S" 'State Program selected.  Retrieve state program ID
-                            newContact.ProgramId = mAvailableReferralItems(index).StateProgramId
+                            newContact.ProgramId = mAvailableReferralItems.Item(index).StateProgramId
                             newContact.Statelocal = "S"
                         Case "A" 'Local agency program selected.  Retrieve local agency program ID
-                            newContact.ProgramId = mAvailableReferralItems(index).AgencyProgramId
+                            newContact.ProgramId = mAvailableReferralItems.Item(index).AgencyProgramId
                             newContact.Statelocal = "A"
                         Case "C" 'Local clinic program selected.  Retrieve local clinic program ID
-                            newContact.ProgramId = mAvailableReferralItems(index).ClinicProgramId
+                            newContact.ProgramId = mAvailableReferralItems.Item(index).ClinicProgramId
                             newContact.Statelocal = "C"
                     End Select
 
@@ -594,29 +594,29 @@ Public Class ctlReferrals
 
                     filterByReferralDate = New DataAccess.Filters
 
-                    filterByReferralDate.Add(New DataAccess.Filter("StateLocal", DataAccess.OperatorType.Equal, mSelectedReferralItems(index).ProgramLevel), DataAccess.ComparerType.[And])
+                    filterByReferralDate.Add(New DataAccess.Filter("StateLocal", DataAccess.OperatorType.Equal, mSelectedReferralItems.Item(index).ProgramLevel), DataAccess.ComparerType.[And])
 
                     'Refer to ParticipantProgramContactDetail Procedure to determine reason for lookup
                     'By specifying the ProgramLevel as well in the CASE statement, I ensure that the correct ProgramID is retrieved based on where the program is derived 
-                    Select Case mSelectedReferralItems(index).ProgramLevel
+                    Select Case mSelectedReferralItems.Item(index).ProgramLevel
 
                         Case StateLevel
 
-                            programIdString = CStr(mSelectedReferralItems(index).StateProgramId)
+                            programIdString = CStr(mSelectedReferralItems.Item(index).StateProgramId)
 
                         Case AgencyLevel
 
-                            programIdString = CStr(mSelectedReferralItems(index).AgencyProgramId)
+                            programIdString = CStr(mSelectedReferralItems.Item(index).AgencyProgramId)
 
                         Case ClinicLevel
 
-                            programIdString = CStr(mSelectedReferralItems(index).ClinicProgramId)
+                            programIdString = CStr(mSelectedReferralItems.Item(index).ClinicProgramId)
 
                     End Select
 
                     ' The filter matches on ProgramId, so it depends on ProgramId holding the
                     ' level-specific id set in OnSetControlValues.
-                    filterByReferralDate.Add(New DataAccess.Filter("ProgramId", DataAccess.OperatorType.Equal, mSelectedReferralItems(index).ProgramId), DataAccess.ComparerType.[And])
+                    filterByReferralDate.Add(New DataAccess.Filter("ProgramId", DataAccess.OperatorType.Equal, mSelectedReferralItems.Item(index).ProgramId), DataAccess.ComparerType.[And])
                     rtn = mSelectedReferralItems(index)
                     ' The first matching contact is taken. An empty result throws, and the
                     ' parent form's handler reports it.
@@ -906,7 +906,7 @@ Public Class ctlReferrals
                     End If
                 End If
                 'If value above is true, edit and delete are enabled, in central office only
-                If blnCreatedToday And Utilities.ApplicationMode = Utilities.ApplicationModeType.CentralOffice Then
+                If blnCreatedToday And WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.CentralOffice Then
                     btnEditReferral.Enabled = True
                     btnDelete.Enabled = True
                 Else

@@ -701,7 +701,7 @@ Public Class frmAddBloodwork
             ' produces a warning.
             If LocalCache.BusinessRules.IsAssignRiskFactorsAllowed AndAlso Participant.Certification IsNot Nothing Then
                 If Not mParticipant.Member.InvokedByCGS Then
-                    Logger.Write("Add Risk Factors - frmBloodwork - SaveParticipant")
+                    WIC.Common.Logger.Write("Add Risk Factors - frmBloodwork - SaveParticipant")
                     If ServiceAgents.Instance.ParticipantServicesAgent.HasChangeInRiskfactors(Me.Participant.Member.StateWicId) Then
                         Me.Participant = ServiceAgents.Instance.ParticipantServicesAgent.SaveRiskFactors(Me.Participant)
 

@@ -397,7 +397,7 @@ Public Class frmAddHeightWeight
                         If mParticipant.AnthropContacts Is Nothing Then
                             ' Replaces mParticipant with a reloaded object, so the Participant
                             ' property no longer returns the instance the caller passed in.
-                            mParticipant = ParticipantServicesAgent.GetParticipant(mParticipant.Member.StateWicId)
+                            mParticipant = Instance.ParticipantServicesAgent().GetParticipant(mParticipant.Member.StateWicId)
                             If mParticipant.AnthropContacts Is Nothing Then Exit Sub
                         End If
 
@@ -430,7 +430,7 @@ Public Class frmAddHeightWeight
                         If mParticipant.AnthropContacts Is Nothing Then
                             ' Reloads the participant the same way as the pregnancy branch, with
                             ' the same change to mParticipant.
-                            mParticipant = ParticipantServicesAgent.GetParticipant(mParticipant.Member.StateWicId)
+                            mParticipant = Instance.ParticipantServicesAgent().GetParticipant(mParticipant.Member.StateWicId)
                             If mParticipant.AnthropContacts Is Nothing Then Exit Sub
                         End If
 
@@ -504,11 +504,11 @@ _Exit:
         GetControlValues()
         ' Keeps the contact returned by the save, so the object added to the list below is the
         ' saved one.
-        mAnthropContact = ParticipantServicesAgent.SaveAnthropContact(mAnthropContact)
+        mAnthropContact = Instance.ParticipantServicesAgent().SaveAnthropContact(mAnthropContact)
 
         ' The staff task is recorded only when CertHistoryType is Nothing.
         If mParticipant.CertHistoryControl.CertHistoryType Is Nothing Then
-            SystemServicesAgent.RecordStaffTask(StaffTask.HeightWeight, 1)
+            Instance.SystemServicesAgent().RecordStaffTask(StaffTask.HeightWeight, 1)
         End If
 
         ' Adding the saved contact to the in-memory list makes it the latest measurement seen by
@@ -715,11 +715,11 @@ _Exit:
     Private Sub frmAddHeightWeight_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' In any other application mode, HelpNamespace is left unset.
-        If ApplicationMode = ApplicationModeType.Local Then
+        If WIC.Common.Utilities.ApplicationMode = ApplicationModeType.Local Then
             HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(MainExecutableEnum.WIC, MainExecutableModeEnum.LocalIntake)
-        ElseIf ApplicationMode = ApplicationModeType.Central Then
+        ElseIf WIC.Common.Utilities.ApplicationMode = ApplicationModeType.Central Then
             HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(MainExecutableEnum.WIC, MainExecutableModeEnum.CentralIntake)
-        ElseIf ApplicationMode = ApplicationModeType.LocalAgency Then
+        ElseIf WIC.Common.Utilities.ApplicationMode = ApplicationModeType.LocalAgency Then
             HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(MainExecutableEnum.WIC, MainExecutableModeEnum.LocalAgency)
         End If
 
@@ -786,12 +786,12 @@ _Exit:
             '*********************WIN-3030*****************
             'ASSIGN RISK FACTORS
             If (BusinessRules.IsAssignRiskFactorsAllowed AndAlso Participant.Certification IsNot Nothing AndAlso Not mParticipant.Member.InvokedByCGS) Then
-                Logger.Write("Add Risk Factors - frmAddHeightWeight - SaveRiskFactors")
+                WIC.Common.Logger.Write("Add Risk Factors - frmAddHeightWeight - SaveRiskFactors")
                 ' Risk factors are saved only when the service reports a change. The Participant
                 ' is then replaced by the returned object.
-                Dim lNeedsUpdate As Boolean = ParticipantServicesAgent.HasChangeInRiskfactors(Participant.Member.StateWicId)
+                Dim lNeedsUpdate As Boolean = Instance.ParticipantServicesAgent().HasChangeInRiskfactors(Participant.Member.StateWicId)
                 If lNeedsUpdate Then
-                    Participant = ParticipantServicesAgent.SaveRiskFactors(Participant)
+                    Participant = Instance.ParticipantServicesAgent().SaveRiskFactors(Participant)
                     If mParticipant.CertificationRiskFactors.Count = 0 Then
                         ' ONLY this message, when no risk factors msg is displayed
                         MsgBox("No risk factors assigned to the current certification.", MsgBoxStyle.Exclamation, "Certification Risk Factors")

@@ -40,7 +40,7 @@ Partial Public Class frmAddInfantInfo
     Try
       Dim ApplMgr As New ApplicationManager()
 
-      Dim InfantBO As PostPartumInfant = Infant
+      Dim InfantBO As WIC.Participant.PostPartumInfant = Infant
       Debug.WriteLine("Infant.StateWicId:" & InfantBO.StateWicId)
       If (chkInfantOnWIC.Checked = True) Then
         ' The State WIC ID comes from the linked participant label and is kept only while the
@@ -354,7 +354,7 @@ Partial Public Class frmAddInfantInfo
   Private Function HasOtherSiblingsBreastfeeding() As Boolean
     If Not Me.Participant.PostPartumInfants Is Nothing Then
 
-      For Each sibling As PostPartumInfant In Me.Participant.PostPartumInfants
+      For Each sibling As WIC.Participant.PostPartumInfant In Me.Participant.PostPartumInfants
         ' Returns True as soon as any infant in the collection has amount code "1". An empty or
         ' missing collection gives False.
         If sibling.AmountBreastfeedingCode = "1" Then

@@ -34,13 +34,6 @@ Partial Public Class frmAddInfantInfo
 
 #End Region
 #Region "Properties"
-    Public Property Infant() As WIC.Participant.PostPartumInfant
-    Public Property Participant() As WIC.Participant.Participant
-    Public Property IsInCGSMode() As Boolean
-    ''' <summary>
-    ''' Used as the birth date in chkBreastfeedingNow_CheckedChanged when no member is linked.
-    ''' </summary>
-    Public Property ActualDeliveryDate() As DateTime
 
 #End Region
 

@@ -135,12 +135,6 @@ Partial Public Class frmAddInfantInfo
     Private Const DateFormat As String = "mm/dd/yyyy"
 
     ''' <summary>
-    ''' This auto-implemented property has its own hidden backing field, so it neither reads nor
-    ''' sets mParticipant.
-    ''' </summary>
-    Public Property Participant As WIC.Participant.Participant
-
-    ''' <summary>
     ''' The controls are created only inside InitializeComponent, so every control field stays
     ''' Nothing until it runs.
     ''' </summary>

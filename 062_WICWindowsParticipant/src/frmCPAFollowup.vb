@@ -179,7 +179,7 @@ Public Class frmCPAFollowup
         ' The combo is a DropDownList, so Text is empty only when no item is selected.
         If CType(cboIssueFrequency.Text.Trim.Length = 0, Boolean) Then
             ' "IssueFrequency" is the same string as cboIssueFrequency.Tag.
-            validationErrorsBO.Add(Rule.LevelTypeEnum.Error, rm.GetString(10041).Replace("{Control Label}", lblIssueFrequency.Text), "", "IssueFrequency")
+            validationErrorsBO.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, rm.GetString(10041).Replace("{Control Label}", lblIssueFrequency.Text), "", "IssueFrequency")
         End If
 
         If validationErrorsBO.Count > 0 Then

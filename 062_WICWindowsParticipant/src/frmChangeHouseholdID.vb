@@ -115,7 +115,7 @@ Public Class frmChangeHouseholdID
                     If InStr(telephone, "-") = 0 Then
                         ' Formats an undashed number as 3-3-4, for example "3175551234" becomes
                         ' "317-555-1234". Numbers that already contain a dash are shown unchanged.
-                        telephone = String.Format("{0}-{1}-{2}", Left(telephone, 3), Mid(telephone, 4, 3), Right(telephone, 4))
+                        telephone = String.Format("{0}-{1}-{2}", Strings.Left(telephone, 3), Mid(telephone, 4, 3), Strings.Right(telephone, 4))
                     End If
                     lblTelephone1Val.Text = telephone
                 End If

@@ -270,7 +270,7 @@ Partial Class frmDietIntakeContact
         Me.Controls.Add(Me.grpDietIntakeResponse)
         Me.Controls.Add(Me.lblContactDate)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
-        Me.HaloColor = System.Drawing.Color.FromArgb((CType((255, Byte), Integer)), (CType((128, Byte), Integer)), (CType((0, Byte), Integer)))
+        Me.HaloColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.MinimizeBox = False

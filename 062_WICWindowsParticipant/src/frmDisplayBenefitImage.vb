@@ -1,14 +1,24 @@
 Imports System.Drawing
 Imports System.Drawing.Imaging
 Imports WIC.Common
-Imports System.Windows
+
 
 Public Class frmDisplayBenefitImage
 
     Private mGrab As Boolean
     Private mLastPoint As New Point()
 
+    ''' <summary>
+    ''' Shows the two sides of a benefit (check) image, front above and back below.
+    ''' </summary>
+    Public Sub New(ByVal frontImage As Bitmap, ByVal backImage As Bitmap)
+        InitializeComponent()
+        pbFront.Image = frontImage
+        pbBack.Image = backImage
+    End Sub
+
 #Region " Properties "
+
 
     Private ReadOnly Property WindowWidth() As Integer
         Get

@@ -275,9 +275,9 @@ Public Class frmEBTFoodAdjWiz_AddFormula
                         ElseIf oFoodset.DELIVERYSYSTEMTYPE = WIC.Common.Enums.DeliverySystemType.DirectShipment Then
                             'Add to the direct ship collection unless it's already in there.
                             Dim oFilters As New Filters
-                            oFilters.Add(New Filter("FOODITEMID", , oFoodset.FOODITEMID))
-                            oFilters.Add(New Filter("FIRSTUSEDATE", , oFoodset.FIRSTUSEDATE))
-                            oFilters.Add(New Filter("LASTUSEDATE", , oFoodset.LASTUSEDATE))
+                            oFilters.Add(New Filter("FOODITEMID", DRALENIA.BPDS.DataAccess.OperatorType.Equal, oFoodset.FOODITEMID))
+                            oFilters.Add(New Filter("FIRSTUSEDATE", DRALENIA.BPDS.DataAccess.OperatorType.Equal, oFoodset.FIRSTUSEDATE))
+                            oFilters.Add(New Filter("LASTUSEDATE", DRALENIA.BPDS.DataAccess.OperatorType.Equal, oFoodset.LASTUSEDATE))
                             ' Searched against the sets the first loop already collected, so the
                             ' same period and item is not ordered twice.
                             Dim oTmp As WIC.FoodInstruments.EBTFoodSets = tmpEbtFoodSets.Search(oFilters)
@@ -295,9 +295,9 @@ Public Class frmEBTFoodAdjWiz_AddFormula
                                                        oFoodset.FOODSUBCATEGORYCD, Benefit.Cans_Issued + Benefit.Additional_Cans)
                         ElseIf oFoodset.DELIVERYSYSTEMTYPE = WIC.Common.Enums.DeliverySystemType.DirectShipment Then
                             Dim oFilters As New Filters
-                            oFilters.Add(New Filter("FOODITEMID", , oFoodset.FOODITEMID))
-                            oFilters.Add(New Filter("FIRSTUSEDATE", , oFoodset.FIRSTUSEDATE))
-                            oFilters.Add(New Filter("LASTUSEDATE", , oFoodset.LASTUSEDATE))
+                            oFilters.Add(New Filter("FOODITEMID", DRALENIA.BPDS.DataAccess.OperatorType.Equal, oFoodset.FOODITEMID))
+                            oFilters.Add(New Filter("FIRSTUSEDATE", DRALENIA.BPDS.DataAccess.OperatorType.Equal, oFoodset.FIRSTUSEDATE))
+                            oFilters.Add(New Filter("LASTUSEDATE", DRALENIA.BPDS.DataAccess.OperatorType.Equal, oFoodset.LASTUSEDATE))
                             Dim oTmp As WIC.FoodInstruments.EBTFoodSets = tmpEbtFoodSets.Search(oFilters)
                             If oTmp.Count = 0 Then
                                 oFoodset.ITEMQUANTITY = Benefit.Additional_Cans
@@ -326,9 +326,9 @@ Public Class frmEBTFoodAdjWiz_AddFormula
                             ' collected set.
                             If fi.DeliverySystemType = WIC.Common.Enums.DeliverySystemType.EBT Then
                                 Dim oFilters As New Filters
-                                oFilters.Add(New Filter("FOODITEMID", , fi.FoodInstrumentItems(0).FoodItemId))
-                                oFilters.Add(New Filter("FIRSTUSEDATE", , fiset.FirstUseDate))
-                                oFilters.Add(New Filter("LASTUSEDATE", , fiset.LastUseDate))
+                                oFilters.Add(New Filter("FOODITEMID", DRALENIA.BPDS.DataAccess.OperatorType.Equal, fi.FoodInstrumentItems(0).FoodItemId))
+                                oFilters.Add(New Filter("FIRSTUSEDATE", DRALENIA.BPDS.DataAccess.OperatorType.Equal, fiset.FirstUseDate))
+                                oFilters.Add(New Filter("LASTUSEDATE", DRALENIA.BPDS.DataAccess.OperatorType.Equal, fiset.LastUseDate))
                                 Dim eSets As WIC.FoodInstruments.EBTFoodSets = tmpDirectShipEbtFoodSets.Search(oFilters)
                                 If eSets.Count > 0 Then
                                     Dim eSet As WIC.FoodInstruments.EBTFoodSet = eSets(0)
@@ -451,7 +451,7 @@ Public Class frmEBTFoodAdjWiz_AddFormula
     Private Function DirectShipCreateNewCheckWithSingleItem(ByVal foodSet As WIC.FoodInstruments.EBTFoodSet) As FoodInstrumentSet
 
         Dim qualifier As New Filters
-        qualifier.Add(New Filter("LASTUSEDATE", , foodSet.LASTUSEDATE))
+        qualifier.Add(New Filter("LASTUSEDATE", DRALENIA.BPDS.DataAccess.OperatorType.Equal, foodSet.LASTUSEDATE))
         ' The template is the first set in mPartFoodSets with this last-use date. From the send
         ' click, direct-shipment sets are already gone from that collection.
         Dim foodSets As WIC.FoodInstruments.EBTFoodSets = mPartFoodSets.Search(qualifier)
@@ -599,7 +599,7 @@ Public Class frmEBTFoodAdjWiz_AddFormula
             Dim fiset As New FoodItems
             Dim fiSets As New FoodItems
             Dim qual As New Filters
-            qual.Add(New Filter("FoodItemId", , foodItemId))
+            qual.Add(New Filter("FoodItemId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, foodItemId))
             fiset = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent.GetAllFoodItems
             fiSets = fiset.Search(qual)
             If fiSets.Count > 0 Then

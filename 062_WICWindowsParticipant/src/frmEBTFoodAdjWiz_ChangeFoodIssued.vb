@@ -872,15 +872,15 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
 
                     Dim c As FoodPrescription
                     c = FPs.Item(j)
-                    FPs.Item(j) = FPs.Item(i)
-                    FPs.Item(i) = c
+                    CType(FPs, ArrayList)(j) = FPs.Item(i)
+                    CType(FPs, ArrayList)(i) = c
 
                 ElseIf (FPs.Item(j).PrescriptionDate > FPs.Item(i).PrescriptionDate) AndAlso bAscending = False Then
 
                     Dim c As FoodPrescription
                     c = FPs.Item(j)
-                    FPs.Item(j) = FPs.Item(i)
-                    FPs.Item(i) = c
+                    CType(FPs, ArrayList)(j) = FPs.Item(i)
+                    CType(FPs, ArrayList)(i) = c
 
                 End If
             Next

@@ -62,10 +62,10 @@ Public Class frmEBTFoodAdjWiz_FoodCategory
             ' Builds mlstHave as the distinct base food category ids across every item of every
             ' prescription.
             If Not mParticipant.FoodPrescriptions Is Nothing Then
-                For Each FoodPres As FoodInstruments.FoodPrescription In mParticipant.FoodPrescriptions
+                For Each FoodPres As WIC.FoodInstruments.FoodPrescription In mParticipant.FoodPrescriptions
                     If Not FoodPres.FoodPrescriptionItems Is Nothing Then
-                        Dim Fooditem As FoodInstruments.FoodItem
-                        For Each FoodPrescriptionItem As FoodInstruments.FoodPrescriptionItem In FoodPres.FoodPrescriptionItems
+                        Dim Fooditem As WIC.FoodInstruments.FoodItem
+                        For Each FoodPrescriptionItem As WIC.FoodInstruments.FoodPrescriptionItem In FoodPres.FoodPrescriptionItems
                             Fooditem = LoadFoodItem(FoodPrescriptionItem.FoodItemId)
 
                             If mlstHave.Contains(Fooditem.BaseFoodCategoryId) Then
@@ -220,7 +220,7 @@ Public Class frmEBTFoodAdjWiz_FoodCategory
 #End Region
 
 #Region " Data Load "
-    Private Function LoadFoodItem(ByVal foodItemId As Integer) As FoodInstruments.FoodItem
+    Private Function LoadFoodItem(ByVal foodItemId As Integer) As WIC.FoodInstruments.FoodItem
 
         Try
 
@@ -228,14 +228,14 @@ Public Class frmEBTFoodAdjWiz_FoodCategory
             ' item.
             If mAllFoodItems Is Nothing Then
 
-                mAllFoodItems = New FoodInstruments.FoodItems
+                mAllFoodItems = New WIC.FoodInstruments.FoodItems
                 ' LOAD LOCAL REFERENCE DATA
                 Dim objLookUp As New LocalReferenceData
                 objLookUp.GetData(LocalReferenceData.TableEnum.FoodItem, FoodItemMapping.GetMappings, mAllFoodItems, Nothing, False)
 
             End If
 
-            Dim loadedFoodItems As New FoodInstruments.FoodItems
+            Dim loadedFoodItems As New WIC.FoodInstruments.FoodItems
             Dim filters As New DRALENIA.BPDS.DataAccess.Filters
             filters.Add(New DRALENIA.BPDS.DataAccess.Filter("FoodItemId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, foodItemId), DRALENIA.BPDS.DataAccess.ComparerType.And)
 
@@ -286,17 +286,17 @@ Public Class frmEBTFoodAdjWiz_FoodCategory
 
             objLookUp.GetData(LocalReferenceData.TableEnum.BaseFoodCategory, BaseFoodCategoryMapping.GetMappings, AllPriceType, Nothing, False)
 
-            Dim Choose As FoodInstruments.BaseFoodCategory = Nothing
+            Dim Choose As WIC.FoodInstruments.BaseFoodCategory = Nothing
             Dim Cheese As String = ""
             Dim BaseFoodCategoriesAllowed As New BaseFoodCategories
             Dim CashValueDescription As String = ""
             Dim InfantFruitDescription As String = ""
-            Dim objCashValue As FoodInstruments.BaseFoodCategory = Nothing
-            Dim objInfantFruit As FoodInstruments.BaseFoodCategory = Nothing
+            Dim objCashValue As WIC.FoodInstruments.BaseFoodCategory = Nothing
+            Dim objInfantFruit As WIC.FoodInstruments.BaseFoodCategory = Nothing
 
             ' E and B and the two fruit-and-vegetable categories are held back from the loop, so
             ' they are added at most once below under a combined description.
-            For Each obj As FoodInstruments.BaseFoodCategory In AllPriceType
+            For Each obj As WIC.FoodInstruments.BaseFoodCategory In AllPriceType
                 Select Case obj.BaseFoodCategoryId
                     Case "E"
                         Cheese = obj.Description

@@ -211,7 +211,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplaceStart
             'this should not happen
         End If
         ' Only formula food sets as of today are fetched.
-        Dim EBTPrescriptions As EBTFoodSets = ServiceAgents.Instance.FoodInstrumentServiceAgent.GetEBTFoodSets(mparticipant.StateWicId, BaseFoodCategory.Formula, Today)
+        Dim EBTPrescriptions As EBTFoodSets = ServiceAgents.Instance.FoodInstrumentServiceAgent.GetEBTFoodSets(mparticipant.StateWicId, WIC.Common.Enums.BaseFoodCategory.Formula, Today)
 
 
         ' Food sets are sorted by instrument id. For a repeated cat/subcat, the last set wins for

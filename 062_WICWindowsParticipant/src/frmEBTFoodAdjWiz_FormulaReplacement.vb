@@ -333,7 +333,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
     Private mdicNewFood_FDTU As New Dictionary(Of Date, NewFood)
     Private mdicDSRemoved_LDTU As New Dictionary(Of Date, OldFood)
     Private mlstLDTUThatNeedToBeReissued As New List(Of Date)
-    Private mFormulaCategoryCd As String = BaseFoodCategory.Formula
+    Private mFormulaCategoryCd As String = Enums.BaseFoodCategory.Formula
     Private mException As Exception = Nothing
     Private mbSharesItemWithHousehold As Boolean = False
     Private mdsEBT_AccBal As dsEBTAccountBalance
@@ -455,7 +455,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
                 Dim clsb As New clsBenefit(mNewDistItem.AllowDirectShip)
                 clsb.ReconstitutedOZperCanNew = NewFormula.FormulaYield
                 clsb.ReconstitutedOZperCanOld = OldFormula.FormulaYield
-                clsb.Benefit_Period = Format(Fs.FIRSTUSEDATE, "MM/dd/yyyy") & " - " & Format(Fs.LASTUSEDATE, "MM/dd/yyyy")
+                clsb.Benefit_Period = Strings.Format(Fs.FIRSTUSEDATE, "MM/dd/yyyy") & " - " & Strings.Format(Fs.LASTUSEDATE, "MM/dd/yyyy")
                 clsb.Formula = Fs.FOODSUBCATDESCRIPTION
                 clsb.Amount_Issued = Fs.SumQty
                 clsb.Current = Fs.IsCurrent
@@ -464,7 +464,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
                 clsb.DSDistributionID = Fs.DISTRIBUTIONITEMID
                 clsb.SourceChecks.Add(New Check(Fs.FOODINSTRUMENTSETID, Fs.FOODINSTRUMENTID, Fs.SumQty))
                 Select Case Fs.DELIVERYSYSTEMTYPE
-                    Case DeliverySystemType.EBT
+                    Case Enums.DeliverySystemType.EBT
                         ' Sets are sorted by latest last-use date first. The returned amount
                         ' therefore goes only to the first current EBT set met.
                         If Fs.IsCurrent And Not bReturnedAmountHaveBeenAppliedAlready Then
@@ -476,7 +476,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
                         ' Current is a property passed ByRef, so its setter runs after the call
                         ' with whatever GetRemain left in it.
                         clsb.Amount_Recovered = GetRemain(Fs, clsb.Current)
-                    Case DeliverySystemType.DirectShipment
+                    Case Enums.DeliverySystemType.DirectShipment
                         ' Every current direct-ship set gets the full returned amount.
                         If Fs.IsCurrent Then
                             clsb.Amount_Recovered = 0
@@ -780,13 +780,13 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
             Dim discrepancy As Decimal = CDec(scriptRow.Quantity)
             If discrepancy > 0 Then
                 'First handle the updating of the current food instrument set
-                ebtIssMess.AddFoodInstrumentItemDetailRow("0", scriptRow.Category, scriptRow.Sub_Cat, scriptRow.DistributionItemId, discrepancy.ToString, CInt(AdjustmentType.ReturnedEBT).ToString, _
+                ebtIssMess.AddFoodInstrumentItemDetailRow("0", scriptRow.Category, scriptRow.Sub_Cat, scriptRow.DistributionItemId, discrepancy.ToString, CInt(VoidReplaceReturnTypes.Recovered).ToString, _
                  System.Threading.Thread.CurrentPrincipal.Identity.Name, System.Threading.Thread.CurrentPrincipal.Identity.Name, "0", "0", scriptRow.FoodInstrumentId, "0", mParticipant.Household.HouseholdId)
                 If redemptionItems.Count > 0 Then
                     For Each item As ServiceSiteRedemptionItem In redemptionItems
                         If Convert.ToDouble(scriptRow.IssuanceNumber) = item.IssuanceNumber And mParticipant.StateWicId = item.StateWicId And scriptRow.Category = item.FoodItemCategory And scriptRow.Sub_Cat = item.FoodItemSubcategory And mOldFormula.FoodItemId = item.FoodItemId Then
                             'Transaction that reduces benefits  
-                            ServiceAgents.Instance.FoodInstrumentServiceAgent().SaveServiceSiteRedemption(Convert.ToInt64(Issnum), Convert.ToInt64(mOldFormula.FoodItemId), Convert.ToInt64(scriptRow.DistributionItemId), mAgencyID, mClinicID, Convert.ToDecimal(scriptRow.Quantity), Convert.ToDecimal(item.ClaimAmount), ApplicationManager.CurrentStaffMember.Identity.Name, mParticipant.StateWicId, CType(WIC.Common.Enums.TransactionType.Return, Int16), "Return")
+                            ServiceAgents.Instance.FoodInstrumentServiceAgent().SaveServiceSiteRedemption(Convert.ToInt64(Issnum), Convert.ToInt64(mOldFormula.FoodItemId), Convert.ToInt64(scriptRow.DistributionItemId), mAgencyID, mClinicID, Convert.ToDecimal(scriptRow.Quantity), Convert.ToDecimal(item.ClaimAmount), ApplicationManager.CurrentStaffMember.Identity.Name, mParticipant.StateWicId, CType(WIC.Common.Enums.FoodInstrumentItmDtlTransactionType.ReturnItem, Int16), "Return")
                         End If
                     Next
                 End If
@@ -1258,7 +1258,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
                 fitem.ItemQuantity = newfood.Cans
 
 
-                newfi.DeliverySystemType = DeliverySystemType.DirectShipment
+                newfi.DeliverySystemType = Enums.DeliverySystemType.DirectShipment
                 ' Only current benefits get a paid amount, computed as cans × DSPrice and dated
                 ' today.
                 If Not newfood.IsCurrent Then Exit For

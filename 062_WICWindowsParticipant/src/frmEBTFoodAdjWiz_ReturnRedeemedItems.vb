@@ -51,7 +51,7 @@ Public Class frmEBTFoodAdjWiz_ReturnRedeemedItems
     End Sub
 
     Private Sub frmEBTFoodAdjWiz_ReturnRedeemedItems_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If Common.Utilities.ApplicationMode = Common.Utilities.ApplicationModeType.App Then
+        If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.App Then
             HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory + HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.WICWINDOWS_CLIENT, HelpIntegration.MainExecutableModeEnum.Participant)
         End If
         HelpProvider1.SetHelpNavigator(Me, HelpNavigator.TopicId)
@@ -128,14 +128,14 @@ Public Class frmEBTFoodAdjWiz_ReturnRedeemedItems
     Private Sub nudOpened_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudOpened.KeyPress
         ' Code to allow only numeric values to be input into the textbox.
         If Not (IsNumeric(e.KeyChar)) Then
-            e.Handled = Not (Utilities.IsNumericCharacter(AscW(e.KeyChar)))
+            e.Handled = Not (WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar)))
         End If
     End Sub
 
     Private Sub nudReturned_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudReturned.KeyPress
         ' Code to allow only numeric values to be input into the textbox.
         If Not (IsNumeric(e.KeyChar)) Then
-            e.Handled = Not (Utilities.IsNumericCharacter(AscW(e.KeyChar)))
+            e.Handled = Not (WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar)))
         End If
     End Sub
 

@@ -9,16 +9,16 @@ Imports WIC.[Shared].Settings
 Public Class frmEBTGenerateAccountBalanceReport
 
     Private mEBAHousehold As EBAccount
-    Private mParticipant As Participant
+    Private mParticipant As WIC.Participant.Participant
     Private mResourceManager As New ResourceManager()
     Private mAgencyID As String
     Private mClinicID As String
 
-    Public Property Participant() As Participant
+    Public Property Participant() As WIC.Participant.Participant
         Get
             Return mParticipant
         End Get
-        Set(ByVal value As Participant)
+        Set(ByVal value As WIC.Participant.Participant)
             mParticipant = value
         End Set
     End Property
@@ -128,8 +128,8 @@ Public Class frmEBTGenerateAccountBalanceReport
     ''' </summary>
     Private Function LoadFoodsets(ByVal ab As dsEBTAccountBalance) As Dictionary(Of String, List(Of EBTFoodSet))
         Dim dicFoodsets As New Dictionary(Of String, List(Of EBTFoodSet))
-        Dim fs As New FoodInstruments.EBTFoodSets
-        Dim fs1 As FoodInstruments.EBTFoodSet
+        Dim fs As New WIC.FoodInstruments.EBTFoodSets
+        Dim fs1 As WIC.FoodInstruments.EBTFoodSet
         Dim lstFS As List(Of EBTFoodSet)
         fs = ServiceAgents.Instance.FoodInstrumentServiceAgent.GetEBTFoodSetsByIssuanceNumbers(ab.GetIssuanceList)
 
@@ -284,7 +284,7 @@ Public Class frmEBTGenerateAccountBalanceReport
     Public Function GetCardholderName() As String
 
         Dim hhPrtcpntId As String = Participant.Household.EbtPrimaryCardholderID
-        Dim cardholder As Participant
+        Dim cardholder As WIC.Participant.Participant
         ' Descriptions:    Db Side
         '               Member 2 Id will stored as 0000000001
         '               Member 3 Id will stored as 0000000002

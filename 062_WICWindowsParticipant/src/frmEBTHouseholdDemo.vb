@@ -460,7 +460,7 @@ Partial Public Class frmEBTHouseholdDemo
                 Dim sDOB As String
                 Dim translator As New DRALENIA.BPDS.DataAccess.Translator
 
-                sDOB = ServiceInstance.ParticipantServices().GetProxyDOB(proxyToId, proxySeqNo)
+                sDOB = WIC.ServiceAgents.ServiceInstance.ParticipantServices().GetProxyDOB(proxyToId, proxySeqNo)
                 If sDOB <> "" Then
                     translator.fromXML(sDOB, ownerID)
                     mbrDOB = CDate(ownerID)
@@ -576,9 +576,9 @@ Partial Public Class frmEBTHouseholdDemo
         ' The household-change guided script reads proxies from the household-change source,
         ' matching the DOB lookups in AddProxyToGrid.
         If (Me.IsHHChangeGuidedScript) Then
-            tbl = ServiceInstance.ParticipantServices().GetProxyDataHHChange(mParticipant.Household.HouseholdId)
+            tbl = WIC.ServiceAgents.ServiceInstance.ParticipantServices().GetProxyDataHHChange(mParticipant.Household.HouseholdId)
         Else
-            tbl = ServiceInstance.ParticipantServices().GetProxyData(mParticipant.Household.HouseholdId)
+            tbl = WIC.ServiceAgents.ServiceInstance.ParticipantServices().GetProxyData(mParticipant.Household.HouseholdId)
         End If
 
         Dim translator As New WIC.Common.DataSetTranslator
@@ -649,7 +649,7 @@ Partial Public Class frmEBTHouseholdDemo
         If (mParticipant.Household.EbtAlternateCardholderID.Trim().Length > 0) Then
             additionalCardExists = True
         End If
-        pan = ServiceInstance.ParticipantServices().LoadEBTHouseholdAccount(mParticipant.Household.HouseholdId.ToString, System.Environment.MachineName(), additionalCardExists, mClinicID, mAgencyID)
+        pan = WIC.ServiceAgents.ServiceInstance.ParticipantServices().LoadEBTHouseholdAccount(mParticipant.Household.HouseholdId.ToString, System.Environment.MachineName(), additionalCardExists, mClinicID, mAgencyID)
         Dim ds As New dsEBTHouseholdAccount
         Dim oStringReader As StringReader
 
@@ -717,7 +717,7 @@ Partial Public Class frmEBTHouseholdDemo
         ' remaining rows flagged for the next send.
         For Each row As DataGridViewRow In dgvHouseholdMembers.Rows
             If (row.Cells("DOBChanged").Value = "Y") Then
-                resp = ServiceInstance.ParticipantServices.SaveProxyDOB(row.Cells("ProxyTo").Value, row.Cells("ProxySeqNumber").Value, row.Cells("DOB").Value, mParticipant.Household.HouseholdId)
+                resp = WIC.ServiceAgents.ServiceInstance.ParticipantServices.SaveProxyDOB(row.Cells("ProxyTo").Value, row.Cells("ProxySeqNumber").Value, row.Cells("DOB").Value, mParticipant.Household.HouseholdId)
                 Dim translator As New WIC.Common.DataSetTranslator
                 translator.CheckForException(resp)
                 row.Cells("DOBChanged").Value = ""
@@ -805,7 +805,7 @@ Partial Public Class frmEBTHouseholdDemo
         If IsComplianceBuy Then
             Me.HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory() + HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.Compliance, HelpIntegration.MainExecutableModeEnum.None)
         Else
-            If (ApplicationMode = ApplicationModeType.Management) Then
+            If (WIC.Common.Utilities.ApplicationMode = ApplicationModeType.Management) Then
                 'set to the path to the .chm file & filename
                 Me.HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory() + HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.Wic, HelpIntegration.MainExecutableModeEnum.ManagementExe)
 
@@ -1052,7 +1052,7 @@ Partial Public Class frmEBTHouseholdDemo
                     ' Send EBT Data is disabled during the call and always re-enabled in Finally,
                     ' even when permission or the card check skips the call.
                     btnSendEBTData.Enabled = False
-                    resp = ServiceInstance.ParticipantServices().EbtResetBadPinCount(CType(dgvHouseholdMembers.CurrentRow.Cells("CardNumber").Value, String), System.Environment.MachineName(), mClinicID, mAgencyID)
+                    resp = WIC.ServiceAgents.ServiceInstance.ParticipantServices().EbtResetBadPinCount(CType(dgvHouseholdMembers.CurrentRow.Cells("CardNumber").Value, String), System.Environment.MachineName(), mClinicID, mAgencyID)
                     translator.CheckForException(resp)
                     lblStatus.Text = ebtResetBadPinCount
                 End If
@@ -1092,7 +1092,7 @@ Partial Public Class frmEBTHouseholdDemo
                 translator.WriteXMLResponse(tmpCardholder, CaptureXmlDoc, "", "")
 
 
-                resp = ServiceInstance.ParticipantServices().EBTResetPin(CaptureXmlDoc, mClinicID, mAgencyID, mIsComplianceBuy, True)
+                resp = WIC.ServiceAgents.ServiceInstance.ParticipantServices().EBTResetPin(CaptureXmlDoc, mClinicID, mAgencyID, mIsComplianceBuy, True)
                 translator.CheckForException(resp)
 
                 lblStatus.Text = ebtResetPin
@@ -1197,7 +1197,7 @@ Partial Public Class frmEBTHouseholdDemo
                 End If
             End If
 
-            resp = ServiceInstance.ParticipantServices.SaveEBTHouseholdAccount(captureXmlDoc, mClinicID, mAgencyID, mIsComplianceBuy)
+            resp = WIC.ServiceAgents.ServiceInstance.ParticipantServices.SaveEBTHouseholdAccount(captureXmlDoc, mClinicID, mAgencyID, mIsComplianceBuy)
 
             If IsRemoveCards Then
                 Try

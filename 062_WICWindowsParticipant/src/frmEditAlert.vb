@@ -27,7 +27,7 @@ Public Class frmEditAlert
 
     Protected Overrides Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.Cursor = Cursors.WaitCursor
-        Dim resMgr As New Common.ResourceManager
+        Dim resMgr As New WIC.Common.ResourceManager
 
         Try
             Me.Icon = resMgr.GetIcon(4177D)

@@ -16,11 +16,11 @@ Public Class frmFoodList
     Private mFoodInstrumentBalance As FoodInstrumentBalance
     Private mResourceManager As ResourceManager = New ResourceManager
     Private mBrokenRules As Rules = New Rules
-    Private mUtil As Utilities
+    Private mUtil As WIC.Common.Utilities
     Private mCurrentRowIndex As Integer = -1
     Private mCurrentDistributionItemID As Integer
     Private mCurrentUPC As String
-    Private mInventory As Inventory
+    Private mInventory As WIC.DirectDistribution.Inventory
     Private mStatewicid As String = String.Empty
 
     Private mFoodInstruments As FoodInstrumentList

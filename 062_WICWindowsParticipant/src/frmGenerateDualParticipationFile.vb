@@ -286,7 +286,7 @@ Public Class frmGenerateDualParticipationFile
 
             vProcessControl = New Utilities.ProcessControl
             vTranslator = New DRALENIA.BPDS.DataAccess.Translator
-            vTranslator.fromXML(ServiceInstance.SystemServices().GetProcessControlInfo(), CType(vProcessControl, DRALENIA.BPDS.BusinessObject))
+            vTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.SystemServices().GetProcessControlInfo(), CType(vProcessControl, DRALENIA.BPDS.BusinessObject))
             'Get the prior year qtr start date from process control
             mCalendarPriorQtrStartDate = Convert.ToDateTime(DateSerial(Year(vProcessControl.CalendarCurrentQtrStartDate), Month(vProcessControl.CalendarCurrentQtrStartDate) - 6, 1)).ToString("MM/dd/yyyy")
             ' Stays False while defaults are set. Setting nudQtr and nudYear raises
@@ -334,7 +334,7 @@ Public Class frmGenerateDualParticipationFile
         Dim vProcessControl As New WIC.Utilities.ProcessControl
         Dim vTranslator As New DRALENIA.BPDS.DataAccess.Translator
 
-        vTranslator.fromXML(ServiceInstance.SystemServices().GetProcessControlInfo(), CType(vProcessControl, DRALENIA.BPDS.BusinessObject))
+        vTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.SystemServices().GetProcessControlInfo(), CType(vProcessControl, DRALENIA.BPDS.BusinessObject))
 
         mFedStartDate = DetermineFedStartDate(CType(vProcessControl.FederalCurrentYearStartDate, String), CStr(Year(Date.Today)) & Month(Date.Today).ToString.PadLeft(2))
 
@@ -342,7 +342,7 @@ Public Class frmGenerateDualParticipationFile
         mFFYStartMonth = Month(CDate(mFedStartDate))
 
         'Get the Current Fiscal Year based on the FFY Start month.
-        mCurrentFiscalYear = CInt(GetFederalFiscalYear(CType(mFedStartDate, Date)))
+        mCurrentFiscalYear = CInt(WIC.LocalCache.BusinessRules.GetFederalFiscalYear(CType(mFedStartDate, Date)))
 
         ' The year range is narrowed to the previous and current FFY only when a positive
         ' fiscal year is found. Otherwise the designer range stays.
@@ -523,7 +523,7 @@ Public Class frmGenerateDualParticipationFile
             CheckPath(filePath)
 
             'get the data from server
-            vDualParticipationFileItemsXML = ServiceInstance.CaseLoadServices().GetDualParticipationFileItems(fromDate, toDate)
+            vDualParticipationFileItemsXML = WIC.ServiceAgents.ServiceInstance.CaseLoadServices().GetDualParticipationFileItems(fromDate, toDate)
             vTranslator.fromXML(vDualParticipationFileItemsXML, CType(vDualParticipationFileItems, DRALENIA.BPDS.BusinessObjectCollection))
 
             If Not vDualParticipationFileItems Is Nothing And vDualParticipationFileItems.Count > 0 Then
@@ -678,7 +678,7 @@ Public Class frmGenerateDualParticipationFile
         Dim vTranslator As New DRALENIA.BPDS.DataAccess.Translator
 
         Try
-            vStateProfileXml = ServiceInstance.ParticipantServices().GetStateProfile()
+            vStateProfileXml = WIC.ServiceAgents.ServiceInstance.ParticipantServices().GetStateProfile()
             vTranslator.fromXML(vStateProfileXml, CType(mStateProfile, DRALENIA.BPDS.BusinessObject))
 
         Catch ex As Exception

@@ -479,7 +479,7 @@ Public Class frmGenerateUnduplicatedReportedParticipationReportDialog
                 ElseIf mOutputDestination = OutputDestination.File Then
                     ReportManager.SendReportToFile(o, rptParameters.ToArray, participationDissagregationStats.ReportPath, OutputFileFormat.Excel)
                 ElseIf mOutputDestination = OutputDestination.Viewer Then
-                    ReportManager.SendReportToViewer(o, rptParameters.ToArray, participationDissagregationStats.ReportPath, PrinterType.Reports, participationDissagregationStats.ReportName, CopyCount:=1)
+                    ReportManager.SendReportToViewer(o, rptParameters.ToArray, participationDissagregationStats.ReportPath, PrinterType.Reports, participationDissagregationStats.ReportName, Copies:=1)
                 ElseIf mOutputDestination = OutputDestination.Excel Then
                     Dim objExcel As New Windows.Reporting.ExportToExcel
                     With objExcel
@@ -565,7 +565,7 @@ Public Class frmGenerateUnduplicatedReportedParticipationReportDialog
             Me.HelpProvider1.SetHelpKeyword(Me, "SO/generate_unduplicated_reported_participation_bf_amt_ethnicity_race_cld035.htm")
 
             ' Set select mode of list box
-            Me.lstClinic.SelectionMode = SelectionMode.MultiExtended
+            Me.lstClinic.SelectionMode = System.Windows.Forms.SelectionMode.MultiExtended
 
             Me.optGrantee.Visible = mbIncludeGrantees
             Me.lblGrantee.Visible = mbIncludeGrantees

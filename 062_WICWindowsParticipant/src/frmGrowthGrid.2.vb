@@ -27,16 +27,16 @@ Partial Public Class frmGrowthGrid
 
         Try
 
-            aChart = mCdcCharts.GetChart(Chart.ChartTypeEnum.Wt_Gain)
+            aChart = mCdcCharts.GetChart(Chart.ChartTypeEnum.ctPregravid)
 
             ' Curves are looked up at exactly this X. With no point there, the result is 0. After
             ' an exception the function returns the default 0.
-            temp = aChart.FindPlotSeries(PlotSeries.PlotSeriesTypeEnum.Percent_5).FindPlotPointUsingX(pp.CoordinateX)
+            temp = aChart.PlotSeriesCollection.Find(PlotSeries.PlotSeriesTypeEnum.pst5thPercentile).FindPlotPointUsingX(pp.CoordinateX)
             If temp IsNot Nothing Then
                 If temp.CoordinateY > pp.CoordinateY Then
                     pp.Percentile = 1
                 Else
-                    temp = aChart.FindPlotSeries(PlotSeries.PlotSeriesTypeEnum.Percent_95).FindPlotPointUsingX(pp.CoordinateX)
+                    temp = aChart.PlotSeriesCollection.Find(PlotSeries.PlotSeriesTypeEnum.pst95thPercentile).FindPlotPointUsingX(pp.CoordinateX)
                     If temp IsNot Nothing Then
                         ' Above the 95th curve gives 100, and at or below it gives 50.
                         If temp.CoordinateY < pp.CoordinateY Then
@@ -72,19 +72,19 @@ Partial Public Class frmGrowthGrid
 
         Try
 
-            aChart = mCdcCharts.GetChart(Chart.ChartTypeEnum.Pregravid_BMI)
+            aChart = mCdcCharts.GetChart(Chart.ChartTypeEnum.ctPregravid)
 
             'find PlotSeries above this plot point
             'Is this measurement above the 95th percentile? (i.e., pp to line 95)
-            ps = aChart.FindPlotSeries(PlotSeries.PlotSeriesTypeEnum.Percent_95)
-            CalculateSlopeValues(pp, aChart.FindPlotSeries(PlotSeries.PlotSeriesTypeEnum.Percent_95), MeasurementSlope, CurveSlope)
+            ps = aChart.PlotSeriesCollection.Find(PlotSeries.PlotSeriesTypeEnum.pst95thPercentile)
+            CalculateSlopeValues(pp, aChart.PlotSeriesCollection.Find(PlotSeries.PlotSeriesTypeEnum.pst95thPercentile), MeasurementSlope, CurveSlope)
             ' A measurement that rises more steeply from the preceding 95th-curve point than the
             ' curve itself lies above that curve at this X. The function only returns 0, 50 or
             ' 100. After an exception it returns the default 0.
             If CurveSlope < MeasurementSlope Then
                 percentile = 0
             Else
-                CalculateSlopeValues(pp, aChart.FindPlotSeries(PlotSeries.PlotSeriesTypeEnum.Percent_5), CurveSlope, MeasurementSlope)
+                CalculateSlopeValues(pp, aChart.PlotSeriesCollection.Find(PlotSeries.PlotSeriesTypeEnum.pst5thPercentile), CurveSlope, MeasurementSlope)
                 If CurveSlope > MeasurementSlope Then
                     percentile = 100
                 Else
@@ -182,7 +182,7 @@ Partial Public Class frmGrowthGrid
             For Each aContact As AnthropContact In mAnthropContacts
                 ' The CDC statistics use the unadjusted birth date. Only the WHO statistics
                 ' correct for prematurity.
-                aAgeInMonths = Common.Utilities.GetAgeInMonths(Participant.Member.DateOfBirth, aContact.MeasurementDate)
+                aAgeInMonths = WIC.Common.Utilities.GetAgeInMonths(Participant.Member.DateOfBirth, aContact.MeasurementDate)
                 ' Eighths of an inch and ounces (1/16 lb) are folded into decimals first. For
                 ' example, 30 in 3/8 becomes 30.375 in, and 12 lb 8 oz becomes 12.5 lb.
                 aLengthInCm = WIC.Charting.CdcStatisticsCalculator.InchesToCm(aContact.LengthInches + aContact.LengthEighths * 0.125, False)
@@ -245,7 +245,7 @@ Partial Public Class frmGrowthGrid
                     daysOfPrematurity = 280 - totalDaysGestation
                     deliveryDateAfterAdjustment = Participant.Member.DateOfBirth.AddDays(daysOfPrematurity)
                 End If
-                aAgeInMonths = CType(Common.Utilities.GetAgeInMonths(deliveryDateAfterAdjustment, aContact.MeasurementDate), Double)
+                aAgeInMonths = CType(WIC.Common.Utilities.GetAgeInMonths(deliveryDateAfterAdjustment, aContact.MeasurementDate), Double)
 
                 aLengthInCm = WIC.Charting.WhoStatisticsCalculator.InchesToCm(aContact.LengthInches + aContact.LengthEighths * 0.125)
                 aWeightInKg = WIC.Charting.WhoStatisticsCalculator.LbsToKg(aContact.WeightPounds + aContact.WeightOunces * 0.0625)
@@ -263,9 +263,9 @@ Partial Public Class frmGrowthGrid
 
         ' The codes are compared case-sensitively, so "m" or "f" is rejected.
         If genderCode = "M" Then
-            Return Charting.ChartData.GenderTypeEnum.Boy
+            Return Charting.ChartData.GenderTypeEnum.gtMale
         ElseIf genderCode = "F" Then
-            Return Charting.ChartData.GenderTypeEnum.Girl
+            Return Charting.ChartData.GenderTypeEnum.gtFemale
         Else
             ' -- Gender error HERE!
             MsgBox("Invalid gender code. Must be M or F.", MsgBoxStyle.Information, "Invalid Gender Code")
@@ -283,24 +283,24 @@ Partial Public Class frmGrowthGrid
             ' Each certification overwrites feedback, so the last certification in the collection
             ' decides the description.
             For Each aCertification As WIC.Participant.Certification In Me.Participant.Certifications
-                If aCertification.WicStatusCode = Common.Enums.WicStatusCode.Pregnant Then
+                If aCertification.WicStatusCode = WIC.Common.Enums.WicStatusCode.Pregnant Then
                     ' Pregnant status is described from the LMP start date instead of the birth
                     ' date.
-                    feedback = Common.Utilities.DescriptiveValueOfAge(Me.Participant.Pregnancy.LmpStartDate, aCertification.WicStatusCode, measurementDate, True, False, False)
+                    feedback = WIC.Common.Utilities.DescriptiveValueOfAge(Me.Participant.Pregnancy.LmpStartDate, aCertification.WicStatusCode, measurementDate, True, False, False)
 
                 Else
-                    feedback = Common.Utilities.DescriptiveValueOfAge(dateOfBirth, aCertification.WicStatusCode, measurementDate, False, False, False)
+                    feedback = WIC.Common.Utilities.DescriptiveValueOfAge(dateOfBirth, aCertification.WicStatusCode, measurementDate, False, False, False)
 
                 End If
 
             Next
         Else
             ' With no certifications, the member's own status is used.
-            If Me.Participant.Member.WicStatusCode = Common.Enums.WicStatusCode.Pregnant Then
-                feedback = Common.Utilities.DescriptiveValueOfAge(Me.Participant.Pregnancy.LmpStartDate, Me.Participant.Member.WicStatusCode, measurementDate, True, False, False)
+            If Me.Participant.Member.WicStatusCode = WIC.Common.Enums.WicStatusCode.Pregnant Then
+                feedback = WIC.Common.Utilities.DescriptiveValueOfAge(Me.Participant.Pregnancy.LmpStartDate, Me.Participant.Member.WicStatusCode, measurementDate, True, False, False)
 
             Else
-                feedback = Common.Utilities.DescriptiveValueOfAge(dateOfBirth, Me.Participant.Member.WicStatusCode, measurementDate, False, False, False)
+                feedback = WIC.Common.Utilities.DescriptiveValueOfAge(dateOfBirth, Me.Participant.Member.WicStatusCode, measurementDate, False, False, False)
 
             End If
 

@@ -23,8 +23,14 @@ Partial Public Class frmGrowthGrid
     ''' <summary>
     ''' Here these two charts only supply the axis ranges used to filter points.
     ''' </summary>
-    Friend WithEvents UcScatterChart1 As WIC.Windows.Charting.ucScatterChart
-    Friend WithEvents UcScatterChart2 As WIC.Windows.Charting.ucScatterChart
+    Friend WithEvents UcScatterChart1 As RALRIVEL.Windows.Charting.ucScatterChart
+    Friend WithEvents UcScatterChart2 As RALRIVEL.Windows.Charting.ucScatterChart
+
+    ''' <summary>
+    ''' The participant whose measurements are plotted.
+    ''' </summary>
+    Public Property Participant As WIC.Participant.Participant
+
 
 #End Region
 #Region "Enumerations"
@@ -60,7 +66,7 @@ Partial Public Class frmGrowthGrid
         Dim anthropDBVersionDataSet As New DataSet
         ' The CreateDttm of this row becomes the cutoff that splits measurements by date in every
         ' percentile case below.
-        anthropDBVersionDataSet = ServiceAgents.Instance().SystemServicesAgent().GetDatabaseVersionTable("2.16.00")
+        anthropDBVersionDataSet = ServiceAgents.Instance.SystemServicesAgent().GetDatabaseVersionTable("2.16.00")
         If anthropDBVersionDataSet.Tables(0).Rows.Count > 0 Then
             dateOfUsCDCChange = CDate(anthropDBVersionDataSet.Tables(0).Rows(0).Item("CreateDttm"))
         End If
@@ -103,7 +109,7 @@ Partial Public Class frmGrowthGrid
             End If
 
             thePlotPoint = New PlotPoint
-            thePlotPoint.Type = PlotPointTypeEnum.ImperialStat
+            thePlotPoint.Type = PlotPointTypeEnum.pptMeasurementData
             ageInMonths = WIC.Common.Utilities.GetAgeInMonths(Participant.Member.DateOfBirth, thisAnthropContact.MeasurementDate)
             ' This stays the age from the real birth date. The premature cases overwrite
             ' ageInMonths with a corrected age for the X axis but still gate on this value, so
@@ -115,7 +121,7 @@ Partial Public Class frmGrowthGrid
                 ' recumbent and measured before the cutoff. From 24 months up to but not including
                 ' 36, any position plots. At exactly 36 months, only a standing measurement plots.
                 ' Over 36 months, nothing plots.
-                Case Chart.ChartTypeEnum.GrowthHeightPercentile
+                Case Chart.ChartTypeEnum.ctInfantLengthAge
                     '1.'Use both if measurement date is > = 01/11/2010 and under(< )24 months
                     '2. Use WHO if < 01/11/2010 and < 24 months
                     '3. If >= 01/11/2010 and over the age of 24 months,  use only US CDC  
@@ -157,7 +163,7 @@ Partial Public Class frmGrowthGrid
                 ' Net effect: only ages of 24 months or more plot, so the outer test always holds
                 ' here. Recumbent measurements stop below 36 months, while standing ones have no
                 ' upper age limit in this case.
-                Case Chart.ChartTypeEnum.WHOGrowthHeightPercentile
+                Case Chart.ChartTypeEnum.ctWHOLengthAge
                     'Never allow plotting of anthropData obtained more than 3 years of age with WHO
 
                     'WC 32313 Per requirements, both WHO and CDC stat will now not be shown on tabs with ages greater than 3 years.
@@ -186,7 +192,7 @@ Partial Public Class frmGrowthGrid
                         thePlotPoint = Nothing
                     End If
                 ' Same gating as the CDC height-for-age case, applied to weight.
-                Case Chart.ChartTypeEnum.GrowthWeightPercentile
+                Case Chart.ChartTypeEnum.ctInfantWeightAge
                     '1.'Use both if measurement date is > = 01/11/2010
 
                     '3/11/2012 Changing the CDC upper bound from 2 years(<24) to 3 years (24 <= x <= 36) per WC 46662
@@ -218,7 +224,7 @@ Partial Public Class frmGrowthGrid
                         thePlotPoint = Nothing
                     End If
                 ' Same gating as the WHO height case, applied to weight.
-                Case Chart.ChartTypeEnum.WHOGrowthWeightPercentile
+                Case Chart.ChartTypeEnum.ctWHOWeightAge
                     'Never allow plotting of anthropData obtained more than 3 years of age
 
                     'WC 32313 Per requirements, both WHO and CDC stat will now not be shown on tabs with ages greater than 3 years.
@@ -248,7 +254,7 @@ Partial Public Class frmGrowthGrid
                     End If
                 ' Same gating as the CDC height-for-age case. X is length and Y is weight, so the
                 ' label shows length in place of age.
-                Case Chart.ChartTypeEnum.GrowthWeightForHeightPercentile
+                Case Chart.ChartTypeEnum.ctInfantWeightLength
                     '1.'Use both if measurement date is > = 01/11/2010 and under (< )24 months
                     '2. Use WHO if < 01/11/2010 and < 24 months
                     '3. If >= 01/11/2010 and over the age of 24 months,  use only US CDC  
@@ -280,7 +286,7 @@ Partial Public Class frmGrowthGrid
                         thePlotPoint = Nothing
                     End If
                 ' Same gating as the WHO height case, with length on X and weight on Y.
-                Case Chart.ChartTypeEnum.WHOGrowthWeightForHeightPercentile
+                Case Chart.ChartTypeEnum.ctWHOWeightLength
                     'Never allow plotting of anthropData obtained more than 3 years of age
 
                     'WC 32313 Per requirements, both WHO and CDC stat will now not be shown on tabs with ages greater than 3 years.
@@ -309,7 +315,7 @@ Partial Public Class frmGrowthGrid
                     End If
                 ' There is no gating and no percentile here. Every non-skipped measurement goes
                 ' through, limited only by the axis ranges of UcScatterChart2.
-                Case Chart.ChartTypeEnum.GrowthHeight
+                Case Chart.ChartTypeEnum.ctChildLengthAge
                     thePlotPoint.CoordinateX = WIC.Common.Utilities.GetAgeInMonths(Participant.Member.DateOfBirth, thisAnthropContact.MeasurementDate)
                     thePlotPoint.CoordinateY = thisAnthropContact.LengthInches + (thisAnthropContact.LengthEighths * 0.125)
                     thePlotPoint.Percentile = 0
@@ -320,7 +326,7 @@ Partial Public Class frmGrowthGrid
                 ' X is weeks since birth plus weeks of gestation. A child born at 34 weeks 3 days
                 ' and measured 21 days later gives 3 + 34 + 3/7, about 37.43. Participant.Child
                 ' must be set, because it is read here without the Nothing check made earlier.
-                Case Chart.ChartTypeEnum.GrowthHeightWeeks
+                Case Chart.ChartTypeEnum.ctPremiLengthGestation
                     Dim withWeeksGestation As Double
                     If IsNumeric(Participant.Child.WeeksGestation) Then
                         withWeeksGestation = (DateDiff(DateInterval.Day, Participant.Member.DateOfBirth, _
@@ -342,7 +348,7 @@ Partial Public Class frmGrowthGrid
                     thePlotPoint.SeriesLabelForLegend = CStr(thisAnthropContact.MeasurementDate.ToShortDateString()).PadRight(13) & _
                          GetAgeDescription(thisAnthropContact.MeasurementDate, Participant.Member.DateOfBirth) & _
                          "  " & Format(thePlotPoint.CoordinateY, "#0.0 in").ToString.PadRight(13)
-                Case Chart.ChartTypeEnum.GrowthWeight
+                Case Chart.ChartTypeEnum.ctChildWeightAge
                     thePlotPoint.CoordinateX = WIC.Common.Utilities.GetAgeInMonths(Participant.Member.DateOfBirth, thisAnthropContact.MeasurementDate)
                     thePlotPoint.CoordinateY = thisAnthropContact.WeightPounds + (thisAnthropContact.WeightOunces * 0.0625)
                     thePlotPoint.Percentile = 0
@@ -351,7 +357,7 @@ Partial Public Class frmGrowthGrid
                         "  " & Format(thePlotPoint.CoordinateY, "#0.0 lbs").ToString.PadRight(13)
                     scatterChart = UcScatterChart2
                 ' Same X calculation and missing-gestation default as the length-for-weeks case.
-                Case Chart.ChartTypeEnum.GrowthWeightWeeks
+                Case Chart.ChartTypeEnum.ctPremiWeightGestation
                     Dim withWeeksGestation As Double
                     If IsNumeric(Participant.Child.WeeksGestation) Then
                         withWeeksGestation = (DateDiff(DateInterval.Day, Participant.Member.DateOfBirth, _
@@ -372,7 +378,7 @@ Partial Public Class frmGrowthGrid
                         "  " & Format(thePlotPoint.CoordinateY, "#0.0 lbs").ToString
                 ' Coordinates are filled only for standing measurements. The BMI and its
                 ' percentile come from the CDC statistics entry, not from the contact.
-                Case Chart.ChartTypeEnum.BMI
+                Case Chart.ChartTypeEnum.ctBmiAge
                     If Not thisAnthropContact.WasRecumbent Then
                         thePlotPoint.CoordinateX = WIC.Common.Utilities.GetAgeInMonths(Participant.Member.DateOfBirth, thisAnthropContact.MeasurementDate)
                         thePlotPoint.CoordinateY = mCdcStatisticsList(cnt).BmiStatistics.Bmi
@@ -386,7 +392,7 @@ Partial Public Class frmGrowthGrid
                 ' X is whole weeks since the LMP start: 94 days gives 13.43, which CInt rounds to
                 ' 13. Math.Abs turns a measurement taken before the LMP into a positive week
                 ' count.
-                Case Chart.ChartTypeEnum.Prenatal
+                Case Chart.ChartTypeEnum.ctPregravid
                     thePlotPoint.CoordinateX = Math.Abs(CInt(DateDiff(DateInterval.Day, _
                         Participant.Pregnancy.LmpStartDate, thisAnthropContact.MeasurementDate) / 7))
                     ' Y is the gain over pre-pregnancy weight, and it goes negative when current
@@ -400,7 +406,7 @@ Partial Public Class frmGrowthGrid
                         "  " & _
                         Format(thePlotPoint.CoordinateY, "#0.0 lbs").ToString.PadRight(13) & _
                         Format(thePlotPoint.Percentile, "#0.00") & "%"
-                Case Chart.ChartTypeEnum.Pregravid
+                Case Chart.ChartTypeEnum.ctPregravid
                     thePlotPoint.CoordinateX = Math.Abs(CInt(DateDiff(DateInterval.Day, _
                         Participant.Pregnancy.LmpStartDate, thisAnthropContact.MeasurementDate) / 7))
                     thePlotPoint.CoordinateY = thisAnthropContact.WeightPounds + (thisAnthropContact.WeightOunces * 0.0625) - Participant.Pregnancy.PrePregnancyWeight
@@ -414,7 +420,7 @@ Partial Public Class frmGrowthGrid
                         Format(thePlotPoint.Percentile, "#0.00") & "%"
 
 
-                Case Chart.ChartTypeEnum.PrematureWHOGrowthHeightPercentile
+                Case Chart.ChartTypeEnum.ctPremiLengthAge
                     Dim chronAgeDate As DateTime = Participant.Member.DateOfBirth
                     If weeksGestation <= PrematurityDaysLimit Then
                         ' The days short of 280 (40 weeks) move the birth date forward. For
@@ -448,7 +454,7 @@ Partial Public Class frmGrowthGrid
                     End If
 
 
-                Case Chart.ChartTypeEnum.PrematureWHOGrowthWeightPercentile
+                Case Chart.ChartTypeEnum.ctPremiWeightAge
                     Dim chronAgeDate As DateTime = Participant.Member.DateOfBirth
 
                     If weeksGestation <= PrematurityDaysLimit Then
@@ -477,7 +483,7 @@ Partial Public Class frmGrowthGrid
 
 
                 ' No correction is made here because X is length, not age.
-                Case Chart.ChartTypeEnum.PrematureWHOGrowthWeightForHeightPercentile
+                Case Chart.ChartTypeEnum.ctWHOWeightLength
                     If thisAnthropContact.MeasurementDate >= dateOfUsCDCChange.Date And thisAnthropContact.WasRecumbent Then
                         If thisAnthropContact.WasRecumbent AndAlso ageInMonthsForDateAnthrop < 24 Then
                             thePlotPoint.CoordinateX = thisAnthropContact.LengthInches + (thisAnthropContact.LengthEighths * 0.125)

@@ -830,7 +830,7 @@ Public Class frmHHGuidedScript
                 ' kept by GetQualifiedMembers.
                 xfrIssuanceSet = cp.GetQualifiedMembers(xfrIssuanceSet, True, False)
                 'Check to see if there are any benefits to be transferred
-                Dim noBenefits As Boolean = cp.GetBenefitToXfer(xfrIssuanceSet(0))
+                cp.GetBenefitToXfer(xfrIssuanceSet(0))
 
                 If xfrIssuanceSet(0).BenefitsIssuanceSet.Count = 0 Then
                     MsgBox("No benefits were previously issued to this participant.", MsgBoxStyle.Information, Me.Text)

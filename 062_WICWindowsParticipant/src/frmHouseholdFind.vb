@@ -170,7 +170,7 @@ Public Class frmHouseholdFind
         Try
             ' Marking the key as handled drops any character that is not an allowed address
             ' character.
-            e.Handled = Not (WIC.Common.Utilities.IsAddressCharacter(AscW(e.KeyChar)))
+            e.Handled = Not (WIC.Common.Utilities.IsAddressValid(AscW(e.KeyChar)))
 
         Catch ex As Exception
             HandleException(ex, Me.Text)

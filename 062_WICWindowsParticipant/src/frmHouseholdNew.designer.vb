@@ -579,7 +579,7 @@ Partial Class frmHouseholdNew
         Me.ucboHeardAboutWIC.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboHeardAboutWIC.Location = New System.Drawing.Point(130, 326)
         Me.ucboHeardAboutWIC.Name = "ucboHeardAboutWIC"
-        Me.ucboHeardAboutWIC.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboHeardAboutWIC.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboHeardAboutWIC.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboHeardAboutWIC.Size = New System.Drawing.Size(164, 22)
         Me.ucboHeardAboutWIC.TabIndex = 6
@@ -624,7 +624,7 @@ Partial Class frmHouseholdNew
         Me.ucboRegisterToVote.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboRegisterToVote.Location = New System.Drawing.Point(539, 102)
         Me.ucboRegisterToVote.Name = "ucboRegisterToVote"
-        Me.ucboRegisterToVote.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboRegisterToVote.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboRegisterToVote.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboRegisterToVote.Size = New System.Drawing.Size(200, 21)
         Me.ucboRegisterToVote.TabIndex = 19
@@ -657,7 +657,7 @@ Partial Class frmHouseholdNew
         Me.ucboEducationLevel.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboEducationLevel.Location = New System.Drawing.Point(95, 104)
         Me.ucboEducationLevel.Name = "ucboEducationLevel"
-        Me.ucboEducationLevel.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboEducationLevel.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboEducationLevel.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboEducationLevel.Size = New System.Drawing.Size(343, 21)
         Me.ucboEducationLevel.TabIndex = 18
@@ -690,7 +690,7 @@ Partial Class frmHouseholdNew
         Me.ucboMaritalStatus.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboMaritalStatus.Location = New System.Drawing.Point(95, 78)
         Me.ucboMaritalStatus.Name = "ucboMaritalStatus"
-        Me.ucboMaritalStatus.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboMaritalStatus.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboMaritalStatus.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.HelpProvider1.SetShowHelp(Me.ucboMaritalStatus, False)
         Me.ucboMaritalStatus.Size = New System.Drawing.Size(343, 21)
@@ -724,7 +724,7 @@ Partial Class frmHouseholdNew
         Me.ucboRelationship.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboRelationship.Location = New System.Drawing.Point(95, 49)
         Me.ucboRelationship.Name = "ucboRelationship"
-        Me.ucboRelationship.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboRelationship.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboRelationship.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboRelationship.Size = New System.Drawing.Size(271, 21)
         Me.ucboRelationship.TabIndex = 16

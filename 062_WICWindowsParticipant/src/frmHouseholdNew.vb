@@ -1081,7 +1081,7 @@ Partial Public Class frmHouseholdNew
 
         Try
             'Allow only Alphanumeric and a, and special characters
-            e.Handled = Not Wic.Common.Utilities.IsAddressCharacter(AscW(e.KeyChar))
+            e.Handled = Not Wic.Common.Utilities.IsAddressValid(AscW(e.KeyChar))
 
 
         Catch ex As Exception
@@ -1111,7 +1111,7 @@ Partial Public Class frmHouseholdNew
 
         Try
             'Allow only Alphanumeric and a, and special characters
-            e.Handled = Not Wic.Common.Utilities.IsAddressCharacter(AscW(e.KeyChar))
+            e.Handled = Not Wic.Common.Utilities.IsAddressValid(AscW(e.KeyChar))
 
 
         Catch ex As Exception

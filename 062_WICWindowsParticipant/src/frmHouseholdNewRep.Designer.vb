@@ -96,7 +96,7 @@ Partial Class frmHouseholdNewRep
         Me.ucboRegisterToVote.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboRegisterToVote.Location = New System.Drawing.Point(539, 102)
         Me.ucboRegisterToVote.Name = "ucboRegisterToVote"
-        Me.ucboRegisterToVote.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboRegisterToVote.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboRegisterToVote.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboRegisterToVote.Size = New System.Drawing.Size(200, 21)
         Me.ucboRegisterToVote.TabIndex = 19
@@ -129,7 +129,7 @@ Partial Class frmHouseholdNewRep
         Me.ucboEducationLevel.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboEducationLevel.Location = New System.Drawing.Point(95, 104)
         Me.ucboEducationLevel.Name = "ucboEducationLevel"
-        Me.ucboEducationLevel.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboEducationLevel.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboEducationLevel.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboEducationLevel.Size = New System.Drawing.Size(343, 21)
         Me.ucboEducationLevel.TabIndex = 18
@@ -162,7 +162,7 @@ Partial Class frmHouseholdNewRep
         Me.ucboMaritalStatus.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboMaritalStatus.Location = New System.Drawing.Point(95, 78)
         Me.ucboMaritalStatus.Name = "ucboMaritalStatus"
-        Me.ucboMaritalStatus.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboMaritalStatus.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboMaritalStatus.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboMaritalStatus.Size = New System.Drawing.Size(343, 21)
         Me.ucboMaritalStatus.TabIndex = 17
@@ -195,7 +195,7 @@ Partial Class frmHouseholdNewRep
         Me.ucboRelationship.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboRelationship.Location = New System.Drawing.Point(95, 49)
         Me.ucboRelationship.Name = "ucboRelationship"
-        Me.ucboRelationship.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboRelationship.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboRelationship.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboRelationship.Size = New System.Drawing.Size(271, 21)
         Me.ucboRelationship.TabIndex = 16

@@ -19,11 +19,8 @@ Partial Public Class frmIncomeCalculator
 #End Region
 
 #Region "Class Properties"
-    Public Overloads Property Participant() As WIC.Participant.Participant
-    Public Overloads Property Household() As Household
-    Public Overloads Property Member() As Member
-    Public Overloads Property CurrentIncomeContact() As IncomeContact
 #End Region
+
 
     Private Sub AddIncomeColumnsToDataGrid()
 
@@ -158,7 +155,7 @@ Partial Public Class frmIncomeCalculator
             If Me.Member IsNot Nothing Or Me.Household IsNot Nothing Then
 
                 ' Member must be set here, because its HouseholdId selects the household.
-                Dim householdMembers As Members = ParticipantServicesAgent().GetHouseholdMembers(Me.Member.HouseholdId)
+                Dim householdMembers As Members = Instance.ParticipantServicesAgent().GetHouseholdMembers(Me.Member.HouseholdId)
                 ' Members are sorted by first name, which sets the order in which their histories
                 ' are grouped for CtlIncomeHistory.
                 householdMembers.Sort("FirstName", SortDirection.ASC)
@@ -166,7 +163,7 @@ Partial Public Class frmIncomeCalculator
                 For Each householdMember As Member In householdMembers
 
                     memberIncomeContacts = _
-                      ParticipantServicesAgent().GetMemberIncomeContacts(householdMember.StateWicId)
+                      Instance.ParticipantServicesAgent().GetMemberIncomeContacts(householdMember.StateWicId)
 
 
                     'Does the member have income information?
@@ -223,7 +220,7 @@ Partial Public Class frmIncomeCalculator
                         If CurrentIncomeContact.StateWicId = householdMember.StateWicId Then
 
                             memberIncomeContacts = _
-                                                      ParticipantServicesAgent().GetMemberIncomeContacts(householdMember.StateWicId)
+                                                      Instance.ParticipantServicesAgent().GetMemberIncomeContacts(householdMember.StateWicId)
                             If memberIncomeContacts IsNot Nothing Then
                                 memberIncomeContacts.Add(Me.CurrentIncomeContact)
                                 memberIncomeContacts.Sort("ScreenDate", SortDirection.DESC)
@@ -366,7 +363,7 @@ Partial Public Class frmIncomeCalculator
     Private Function IsInCurrentValidCertification(ByVal certificationId As Integer) As Boolean
         Dim cert As Certification
         Try
-            cert = ParticipantServicesAgent.GetCertification(certificationId)
+            cert = Instance.ParticipantServicesAgent().GetCertification(certificationId)
             ' A Nothing certification falls through with no Return, which yields the Boolean
             ' default, False.
             If cert IsNot Nothing Then
@@ -391,7 +388,7 @@ Partial Public Class frmIncomeCalculator
     Private Function IsInPendingCertification(ByVal pendingCertificationId As Integer) As Boolean
         Dim cert As Certification
         Try
-            cert = ParticipantServicesAgent.GetCertification(pendingCertificationId)
+            cert = Instance.ParticipantServicesAgent().GetCertification(pendingCertificationId)
             If cert IsNot Nothing Then
                 'If not terminated or ineligible and has no end date and a start date covering present
                 If cert.TerminationDate = Date.MinValue And _
@@ -423,7 +420,7 @@ Partial Public Class frmIncomeCalculator
         Dim ds As dsAdjunctiveEligibility
         'Local (Static Tables)
         ds = New dsAdjunctiveEligibility
-        ds = ParticipantServicesAgent.GetAdjunctiveEligibility
+        ds = Instance.ParticipantServicesAgent().GetAdjunctiveEligibility
         ' AcceptChanges marks the loaded rows Unchanged, so they are not seen as pending edits.
         ds.AcceptChanges()
         Return ds
@@ -434,9 +431,9 @@ Partial Public Class frmIncomeCalculator
             Dim ds As New dsAdjEligibilityContact
             ' Date.MinValue means no date filter: all of the member's proof contacts are loaded.
             If ScreenDate = Date.MinValue Then
-                ds = ParticipantServicesAgent.GetAdjEligContactByStateWicID(StateWicID)
+                ds = Instance.ParticipantServicesAgent().GetAdjEligContactByStateWicID(StateWicID)
             Else
-                ds = ParticipantServicesAgent.GetAdjEligContactByStateWicIDandScreenDate(StateWicID, ScreenDate.ToString("MM/dd/yyyy"))
+                ds = Instance.ParticipantServicesAgent().GetAdjEligContactByStateWicIDandScreenDate(StateWicID, ScreenDate.ToString("MM/dd/yyyy"))
             End If
             Dim AdjEligContact As New AdjunctiveEligibilityContact(ds)
             Return AdjEligContact

@@ -231,11 +231,6 @@ Partial Public Class frmIncomeCalculator
     Private ComboEventFired As Boolean = False
     Private IsGridResize As Boolean = False
 
-    ''' <summary>
-    ''' This is an auto-property with its own hidden backing field. It is not the mParticipant
-    ''' field, and setting one does not change the other.
-    ''' </summary>
-    Public Property Participant As WIC.Participant.Participant
 
     ''' <summary>
     ''' InitializeComponent must run before any control field is used, because the controls are

@@ -22,7 +22,7 @@ Partial Public Class frmInfantsBornFromThisPregnancy
     Inherits DRALENIA.BPDS.Windows.Forms.Form
 
     Private mParticipant As WIC.Participant.Participant
-    Private mPostPartumInfant As New PostPartumInfant
+    Private mPostPartumInfant As New WIC.Participant.PostPartumInfant
     Private mUser As WIC.Security.User
     Private mResourceManager As New ResourceManager
     Private mSortDirection As SortDirection
@@ -187,8 +187,8 @@ Partial Public Class frmInfantsBornFromThisPregnancy
 
     Private Sub PopulateInfantsBornGrid()
 
-        Dim infants As New PostPartumInfants
-        Dim infant As PostPartumInfant
+        Dim infants As New WIC.Participant.PostPartumInfants
+        Dim infant As WIC.Participant.PostPartumInfant
         Dim ageInYears As Integer
         Dim descriptiveAge As String
 
@@ -470,7 +470,7 @@ Partial Public Class frmInfantsBornFromThisPregnancy
     ''' InvokedByCGS is set first so that the save carries the current mode.
     ''' </summary>
     Private Sub SaveRiskFactorsForMomAndInfant()
-        Dim infant As PostPartumInfant
+        Dim infant As WIC.Participant.PostPartumInfant
         Dim infantParticipant As WIC.Participant.Participant
 
         mParticipant.Member.InvokedByCGS = IsInCGSMode
@@ -541,7 +541,7 @@ Partial Public Class frmInfantsBornFromThisPregnancy
     ''' record, against the exclusive breastfeeding code.
     ''' </summary>
     Private Function HasOtherSiblingsBreastfeeding() As Boolean
-        Dim infantItem As PostPartumInfant
+        Dim infantItem As WIC.Participant.PostPartumInfant
         If Not mParticipant.PostPartumInfants Is Nothing Then
             For Each infantItem In mParticipant.PostPartumInfants
                 If infantItem.AmountBreastfeedingCode = ExclusivelyBreastfeedingCode Then
@@ -563,11 +563,11 @@ Partial Public Class frmInfantsBornFromThisPregnancy
             'Set the caption of the form
             Me.Text = FormCaption
             ' Set Help file
-            If ApplicationMode() = ApplicationModeType.WINDOWS Then
+            If WIC.Common.Utilities.ApplicationMode = ApplicationModeType.WINDOWS Then
                 Me.HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.WICMain, WIC.Common.HelpIntegration.MainExecutableModeEnum.WINDOWS)
-            ElseIf ApplicationMode() = ApplicationModeType.STATE_OFFICE_APPLICATION Then
+            ElseIf WIC.Common.Utilities.ApplicationMode = ApplicationModeType.STATE_OFFICE_APPLICATION Then
                 Me.HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.WICMain, WIC.Common.HelpIntegration.MainExecutableModeEnum.STATE_OFFICE_APPLICATION)
-            ElseIf ApplicationMode() = ApplicationModeType.CAPPS Then
+            ElseIf WIC.Common.Utilities.ApplicationMode = ApplicationModeType.CAPPS Then
                 Me.HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.WICMain, WIC.Common.HelpIntegration.MainExecutableModeEnum.CAPPS)
             End If
 
@@ -579,7 +579,7 @@ Partial Public Class frmInfantsBornFromThisPregnancy
             End If
 
             'Agency Applications has add, edit, delete buttons disabled in view only mode
-            If ApplicationMode() = ApplicationModeType.WINDOWS And Not IsViewOnly Then
+            If WIC.Common.Utilities.ApplicationMode = ApplicationModeType.WINDOWS And Not IsViewOnly Then
                 btnDetails.Enabled = False
                 btnDetails.Visible = False
                 If Not mParticipant.Certification Is Nothing Then
@@ -607,7 +607,7 @@ Partial Public Class frmInfantsBornFromThisPregnancy
                         btnDelete.Visible = True
                     End If
                 End If
-            ElseIf ApplicationMode() = ApplicationModeType.CAPPS Or ApplicationMode() = ApplicationModeType.STATE_OFFICE_APPLICATION Then
+            ElseIf WIC.Common.Utilities.ApplicationMode = ApplicationModeType.CAPPS Or WIC.Common.Utilities.ApplicationMode = ApplicationModeType.STATE_OFFICE_APPLICATION Then
                 btnAdd.Visible = False
                 btnEdit.Visible = False
                 btnDelete.Visible = False
@@ -747,7 +747,7 @@ Partial Public Class frmInfantsBornFromThisPregnancy
     ''' certification with no termination date.
     ''' </summary>
     Private Sub dgInfants_SelectionChanged() Handles dgInfants.SelectionChanged
-        If ApplicationMode() = ApplicationModeType.WINDOWS And Not IsViewOnly Then
+        If WIC.Common.Utilities.ApplicationMode = ApplicationModeType.WINDOWS And Not IsViewOnly Then
             If Not mParticipant.Certification Is Nothing Then
                 If IsInCGSMode Or _
                 ((mParticipant.Certification.EffectiveDate) <> Date.MinValue And _
@@ -756,7 +756,7 @@ Partial Public Class frmInfantsBornFromThisPregnancy
                     If mParticipant.Certification.TerminationDate = Date.MinValue Then
                         ' The grid's current row number is the index used to pick the infant that
                         ' Delete acts on.
-                        mPostPartumInfant = CType(mParticipant.PostPartumInfants.Item(dgInfants.CurrentCell.RowNumber), PostPartumInfant)
+                        mPostPartumInfant = CType(mParticipant.PostPartumInfants.Item(dgInfants.CurrentCell.RowNumber), WIC.Participant.PostPartumInfant)
                         If Not IsViewOnly Then
                             btnDelete.Enabled = True
                         End If
@@ -768,7 +768,7 @@ Partial Public Class frmInfantsBornFromThisPregnancy
                 ElseIf ((mParticipant.Certification.EffectiveDate) = Date.MinValue And _
                 (mParticipant.Certification.EndDate) = Date.MinValue And _
                 (mParticipant.Certification.TerminationDate) <> Date.MinValue) Then
-                    mPostPartumInfant = CType(mParticipant.PostPartumInfants.Item(dgInfants.CurrentCell.RowNumber), PostPartumInfant)
+                    mPostPartumInfant = CType(mParticipant.PostPartumInfants.Item(dgInfants.CurrentCell.RowNumber), WIC.Participant.PostPartumInfant)
                     If Not IsViewOnly Then
                         btnDelete.Enabled = False
                     End If

@@ -83,7 +83,7 @@ Public Class frmInterviewAgencyQuestionWizard1
             MyBase.OnModeChanged(e)
 
             ' At design time the child controls are not switched to the form's mode.
-            If Utilities.DesignMode(Me) = False Then
+            If WIC.Common.Utilities.DesignMode(Me) = False Then
                 Me.Options.Mode = Mode
                 ' Targeting questions can only be opened outside Add mode.
                 btnTargetingQuestions.Visible = (Mode <> FormModeTypeEnum.Add)

@@ -140,7 +140,7 @@ Public Class frmInterviewAgencyQuestions
         Try
             MyBase.OnLoad(e)
             ' Loading is skipped in the designer.
-            If Not Utilities.DesignMode(Me) Then
+            If Not WIC.Common.Utilities.DesignMode(Me) Then
                 LoadPropertyNames()
                 LoadData()
             End If
@@ -157,19 +157,19 @@ Public Class frmInterviewAgencyQuestions
         Dim agency As InterviewAgency = New InterviewAgency
         Dim question As InterviewQuestion = New InterviewQuestion
 
-        ColInterviewAgencyID = Utilities.GetPropertyName(Function() agency.InterviewAgencyID)
-        ColInterviewID = Utilities.GetPropertyName(Function() agency.InterviewID)
-        ColEffectiveDate = Utilities.GetPropertyName(Function() question.EffectiveDate)
-        ColEndDate = Utilities.GetPropertyName(Function() question.EndDate)
-        ColWicCategory = Utilities.GetPropertyName(Function() agency.WICStatus)
-        ColAgeCategory = Utilities.GetPropertyName(Function() agency.AgeCategoryID)
-        ColBreastfeedingAmount1 = Utilities.GetPropertyName(Function() agency.AmountBreastfeeding)
-        ColQuestionType = Utilities.GetPropertyName(Function() question.QuestionType)
-        ColQuestionName = Utilities.GetPropertyName(Function() question.InterviewNameID)
-        ColQuestionText = Utilities.GetPropertyName(Function() question.InterviewTextID)
-        ColQuestionID = Utilities.GetPropertyName(Function() question.InterviewQuestionID)
-        ColQuestionSortValue = Utilities.GetPropertyName(Function() question.SortValue)
-        ColQuestionCreateDate = Utilities.GetPropertyName(Function() question.CreateDate)
+        ColInterviewAgencyID = WIC.Common.Utilities.GetPropertyName(Function() agency.InterviewAgencyID)
+        ColInterviewID = WIC.Common.Utilities.GetPropertyName(Function() agency.InterviewID)
+        ColEffectiveDate = WIC.Common.Utilities.GetPropertyName(Function() question.EffectiveDate)
+        ColEndDate = WIC.Common.Utilities.GetPropertyName(Function() question.EndDate)
+        ColWicCategory = WIC.Common.Utilities.GetPropertyName(Function() agency.WICStatus)
+        ColAgeCategory = WIC.Common.Utilities.GetPropertyName(Function() agency.AgeCategoryID)
+        ColBreastfeedingAmount1 = WIC.Common.Utilities.GetPropertyName(Function() agency.AmountBreastfeeding)
+        ColQuestionType = WIC.Common.Utilities.GetPropertyName(Function() question.QuestionType)
+        ColQuestionName = WIC.Common.Utilities.GetPropertyName(Function() question.InterviewNameID)
+        ColQuestionText = WIC.Common.Utilities.GetPropertyName(Function() question.InterviewTextID)
+        ColQuestionID = WIC.Common.Utilities.GetPropertyName(Function() question.InterviewQuestionID)
+        ColQuestionSortValue = WIC.Common.Utilities.GetPropertyName(Function() question.SortValue)
+        ColQuestionCreateDate = WIC.Common.Utilities.GetPropertyName(Function() question.CreateDate)
 
         With SearchFields
             HeaderEffectiveDate = .ctlEffectiveDate.Text
@@ -220,7 +220,7 @@ Public Class frmInterviewAgencyQuestions
     Protected Overrides Sub OnModeChanged(ByVal e As EventArgs)
         Try
             MyBase.OnModeChanged(e)
-            If Not Utilities.DesignMode(Me) Then
+            If Not WIC.Common.Utilities.DesignMode(Me) Then
                 SearchFields.Mode = Mode
                 SearchResults.Mode = Mode
 
@@ -234,7 +234,7 @@ Public Class frmInterviewAgencyQuestions
     End Sub
 
     Private Sub DeleteEditPoint()
-        ServiceAgents.Instance.ParticipantServicesAgent.DeleteInterviewAgencyPackageEditPoint(AgencyID, InterviewType, Utilities.GetModifyUserID)
+        ServiceAgents.Instance.ParticipantServicesAgent.DeleteInterviewAgencyPackageEditPoint(AgencyID, InterviewType, WIC.Common.Utilities.GetModifyUserID)
     End Sub
 
     Private Sub SaveEditPoint()
@@ -245,7 +245,7 @@ Public Class frmInterviewAgencyQuestions
     End Sub
 
     Private Sub SaveChanges()
-        ServiceAgents.Instance.ParticipantServicesAgent.SaveInterviewAgencyPackage(Package, Utilities.GetModifyUserID)
+        ServiceAgents.Instance.ParticipantServicesAgent.SaveInterviewAgencyPackage(Package, WIC.Common.Utilities.GetModifyUserID)
         mHasChanges = False
     End Sub
 
@@ -342,7 +342,17 @@ Public Class frmInterviewAgencyQuestions
 
 #Region " Methods - Private Methods  "
 
+    ''' <summary>
+    ''' Fills the grid when the form opens: every question of the package, with no search filters
+    ''' and no no-results message.
+    ''' </summary>
+    Private Sub LoadData()
+        AddColumns()
+        Search(False, 0, False)
+    End Sub
+
     Private Sub AddColumns()
+
         With SearchResults.dgvResults
             If .Columns.Count = 0 Then
                 .StyleAsReadOnly()
@@ -399,7 +409,7 @@ Public Class frmInterviewAgencyQuestions
                 pWicStatusIDs = CStr(If(.cboWICStatus.SelectedIndex >= 0, .cboWICStatus.SelectedValue, Nothing))
                 pAgeCategoryIDs = CStr(If(.cboAgeCategory.SelectedIndex >= 0, .cboAgeCategory.SelectedValue, Nothing))
                 pBreastfeedingAmountIDs = CStr(If(.cboBreastfeedingAmount1.SelectedIndex >= 0, .cboBreastfeedingAmount1.SelectedValue, Nothing))
-                pQuestionTypes = Utilities.GetSelectedValues(.lstQuestionType)
+                pQuestionTypes = WIC.Common.Utilities.GetSelectedValues(.lstQuestionType)
 
                 pQuestionEffectiveBefore = .ctlEffectiveDate.BeforeDate
                 pQuestionEffectiveAfter = .ctlEffectiveDate.AfterDate
@@ -497,7 +507,7 @@ Public Class frmInterviewAgencyQuestions
             Catch ex As Exception
                 ' On any failure the partly filled grid is emptied before the exception is
                 ' rethrown.
-                Utilities.ClearDataGridView(SearchResults.dgvResults)
+                WIC.Common.Utilities.ClearDataGridView(SearchResults.dgvResults)
                 Throw
             Finally
                 SearchResults.dgvResults.ResumePaint()

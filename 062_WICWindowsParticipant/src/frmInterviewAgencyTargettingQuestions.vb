@@ -204,7 +204,7 @@ Public Class frmInterviewAgencyTargettingQuestions
 
             Select Case FeatureType
                 Case (WIC.Security.FeatureTypeEnum.AgencyInterviewQuestions)
-                    SetHelpTopic(GetHelpPath(Interviews, Normal), "101600")
+                    SetHelpTopic(GetHelpPath(MainExecutableEnum.Interviews, MainExecutableModeEnum.Normal), "101600")
                 Case (WIC.Security.FeatureTypeEnum.AgencyInterviewTarget)
                     SetHelpTopic(GetHelpPath(MainExecutableEnum.WIC, Normal), "402300")
             End Select

@@ -141,11 +141,11 @@ Public Class frmInvestigationResult
     Private Sub frmInvestigationResult_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Cursor = Cursors.WaitCursor
-        Me.HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & Common.HelpIntegration.GetHelpPath(Common.HelpIntegration.MainExecutableEnum.WIC32, Common.HelpIntegration.MainExecutableModeEnum.Admin)
-        Dim rm As New Common.ResourceManager
+        Me.HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.WIC32, WIC.Common.HelpIntegration.MainExecutableModeEnum.Admin)
+        Dim rm As New WIC.Common.ResourceManager
         Try
 
-            Me.Icon = rm.GetIcon(Common.ResourceManager.ResourceIcons.DeleteEdit)
+            Me.Icon = rm.GetIcon(WIC.Common.ResourceManager.ResourceIcons.DeleteEdit)
             Cursor = Cursors.WaitCursor
 
             ' The codes must be bound first, or setting SelectedValue in InitialInterface has

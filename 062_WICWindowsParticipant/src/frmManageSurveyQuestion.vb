@@ -174,7 +174,7 @@ Public Class frmManageSurveyQuestion
             Return Value
         End Get
         Set(ByVal value As String)
-            Utilities.SetComboBoxValue(cboRequired, value)
+            WIC.Common.Utilities.SetComboBoxValue(cboRequired, value)
         End Set
     End Property
 
@@ -187,7 +187,7 @@ Public Class frmManageSurveyQuestion
             Return Value
         End Get
         Set(ByVal Value As String)
-            Utilities.SetComboBoxValue(cboWicStatus, Value)
+            WIC.Common.Utilities.SetComboBoxValue(cboWicStatus, Value)
         End Set
     End Property
 
@@ -307,8 +307,8 @@ Public Class frmManageSurveyQuestion
 
             MyBase.OnLoad(e)
 
-            ReferenceDictionary.WicStatus.Load(cboWicStatus, Nothing)
-            ReferenceDictionary.UseCodeRequired.Load(cboRequired, Me.Mode = FormModeTypeEnum.Lookup, Nothing)
+            WIC.LocalCache.ReferenceDictionary.WicStatus.Load(cboWicStatus, Nothing)
+            WIC.LocalCache.ReferenceDictionary.UseCodeRequired.Load(cboRequired, Me.Mode = FormModeTypeEnum.Lookup, Nothing)
 
             If (Question IsNot Nothing) Then
                 QuestionID = Question.CaptionId
@@ -381,7 +381,7 @@ Public Class frmManageSurveyQuestion
                 For i = 0 To Slots.Count - 1
                     ' Radios are found by the name "rdo" plus the ordinal word; a radio not found
                     ' by that name is skipped and keeps its enabled state.
-                    Dim Ctls() As Control = Me.Controls.Find("rdo" & Utilities.ConvertNumberToOrdinalWords(i + 1), True)
+                    Dim Ctls() As Control = Me.Controls.Find("rdo" & WIC.Common.Utilities.ConvertNumberToOrdinalWords(i + 1), True)
                     Dim rdoPos As RadioButton = CType(If(Ctls IsNot Nothing AndAlso Ctls.Count > 0, Ctls(0), Nothing), RadioButton)
                     If (rdoPos IsNot Nothing) Then
                         ' A slot taken by another question is disabled; this question's own slot

@@ -108,7 +108,7 @@ Public Class frmParticipantOnSite
                     ' Column 0 is the checkbox column that LoadGrid inserts ahead of the bound
                     ' columns.
                     If row.Cells(0).Value = True Then
-                        Dim member As WIC.Participant.Member = ParticipantServicesAgent().GetMember(memberStateWicId)
+                        Dim member As WIC.Participant.Member = Instance.ParticipantServicesAgent().GetMember(memberStateWicId)
                         Dim memberExternalId As String = member.ExternalID
                         Try
                             ' With external updates disabled, checked members go straight to the
@@ -117,7 +117,7 @@ Public Class frmParticipantOnSite
 
                                 Dim AutoUpdate As WIC.Participant.VelvirexUpdateData
                                 Dim DupData As WIC.Participant.VelvirexDupData
-                                DupData = ParticipantServicesAgent.DetermineSDUP(memberExternalId)
+                                DupData = Instance.ParticipantServicesAgent().DetermineSDUP(memberExternalId)
 
 
 
@@ -135,7 +135,7 @@ Public Class frmParticipantOnSite
                                             Continue For 'should skip processing this participant
                                         End If
                                         DupData.StateWicID = memberStateWicId
-                                        Dim bUpdated As Boolean = ParticipantServicesAgent.SaveDupScenerio1(DupData)
+                                        Dim bUpdated As Boolean = Instance.ParticipantServicesAgent().SaveDupScenerio1(DupData)
                                         If Not bUpdated Then
                                             MsgBox("The change failed to execute correctly.", MsgBoxStyle.OkOnly, MESSAGE_BOX_TITLE)
                                         Else
@@ -157,7 +157,7 @@ Public Class frmParticipantOnSite
                                             DupData.StateWicID = memberStateWicId
                                             DupData.RestoreToAgencyID = member.AgencyId
                                             DupData.RestoreToServiceSiteID = member.ClinicId
-                                            Dim bUpdated As Boolean = ParticipantServicesAgent.SaveDupScenerio2(DupData)
+                                            Dim bUpdated As Boolean = Instance.ParticipantServicesAgent().SaveDupScenerio2(DupData)
                                             If Not bUpdated Then
                                                 MsgBox("The change failed to execute correctly.", MsgBoxStyle.OkOnly, MESSAGE_BOX_TITLE)
                                             Else
@@ -176,7 +176,7 @@ Public Class frmParticipantOnSite
                                         If confirmmsg = MsgBoxResult.Cancel Then
                                             Continue For 'should skip processing this participant
                                         End If
-                                        Dim bUpdated As Boolean = ParticipantServicesAgent.SaveUnDupScenerio1(DupData)
+                                        Dim bUpdated As Boolean = Instance.ParticipantServicesAgent().SaveUnDupScenerio1(DupData)
                                         If Not bUpdated Then
                                             MsgBox("The change failed to execute correctly.", MsgBoxStyle.OkOnly, MESSAGE_BOX_TITLE)
 
@@ -187,7 +187,7 @@ Public Class frmParticipantOnSite
                                         If confirmmsg = MsgBoxResult.Cancel Then
                                             Continue For 'should skip processing this participant
                                         End If
-                                        Dim bUpdated As Boolean = ParticipantServicesAgent.SaveUnDupScenerio2(DupData)
+                                        Dim bUpdated As Boolean = Instance.ParticipantServicesAgent().SaveUnDupScenerio2(DupData)
                                         If Not bUpdated Then
                                             MsgBox("The change failed to execute correctly.", MsgBoxStyle.OkOnly, MESSAGE_BOX_TITLE)
                                         End If
@@ -200,7 +200,7 @@ Public Class frmParticipantOnSite
 
                                 ' This runs after the duplicate handling so that it sees an ID
                                 ' replaced in case 0 or 1.
-                                AutoUpdate = ParticipantServicesAgent.GetAutomaticExternalUpdateData(memberExternalId)
+                                AutoUpdate = Instance.ParticipantServicesAgent().GetAutomaticExternalUpdateData(memberExternalId)
                                 If AutoUpdate.AreThereAutomaticUpdates Then
 
                                     Dim confirmResult As DialogResult = MsgBox(AutoUpdate.DescriptionForAutomaticUpdates, MsgBoxStyle.OkCancel, MESSAGE_BOX_TITLE)
@@ -208,7 +208,7 @@ Public Class frmParticipantOnSite
                                         Continue For 'should skip processing this participant
                                     End If
 
-                                    Dim bUpdate As Boolean = ParticipantServicesAgent.SaveAutomaticExternalUpdates(AutoUpdate)
+                                    Dim bUpdate As Boolean = Instance.ParticipantServicesAgent().SaveAutomaticExternalUpdates(AutoUpdate)
                                     If Not bUpdate Then
                                         MsgBox("The update failed to execute correctly.", MsgBoxStyle.OkOnly, MESSAGE_BOX_TITLE)
 
@@ -225,7 +225,7 @@ Public Class frmParticipantOnSite
                                     If approvalResult = System.Windows.Forms.DialogResult.Cancel Then
                                         Continue For 'should skip processing this participant
                                     ElseIf approvalResult = System.Windows.Forms.DialogResult.No Then
-                                        Dim bRejected As Boolean = ParticipantServicesAgent.RejectExternalUpdates(AutoUpdate)
+                                        Dim bRejected As Boolean = Instance.ParticipantServicesAgent().RejectExternalUpdates(AutoUpdate)
                                         If Not bRejected Then
                                             MsgBox("The update failed to execute correctly.", MsgBoxStyle.OkOnly, MESSAGE_BOX_TITLE)
 
@@ -237,7 +237,7 @@ Public Class frmParticipantOnSite
                                             Continue For
                                         End If
                                     Else
-                                        Dim bApprove As Boolean = ParticipantServicesAgent.SaveApprovalExternalUpdates(AutoUpdate)
+                                        Dim bApprove As Boolean = Instance.ParticipantServicesAgent().SaveApprovalExternalUpdates(AutoUpdate)
                                         If Not bApprove Then
                                             MsgBox("The update failed to execute correctly.", MsgBoxStyle.OkOnly, MESSAGE_BOX_TITLE)
 
@@ -280,7 +280,7 @@ Public Class frmParticipantOnSite
                     locationName = staffAgencyId & "-" & staffServiceSiteId
                     ' The format is month, day, four-digit year, then hour (24-hour clock), minute
                     ' and second, giving 14 digits.
-                    ccd = ParticipantServicesAgent.ToggleOnSite(memberStateWicId, _dateTime.ToString("MMddyyyyHHmmss"), locationName)
+                    ccd = Instance.ParticipantServicesAgent().ToggleOnSite(memberStateWicId, _dateTime.ToString("MMddyyyyHHmmss"), locationName)
                     If CType(row.DataBoundItem, WIC.Participant.MemberListItem).StateWicId = Me._stateWicId Then
                         ' Member alerts are shown only for the form's own participant, and only
                         ' when ToggleOnSite returns a positive value.
@@ -289,8 +289,8 @@ Public Class frmParticipantOnSite
                                 Dim frm As New frmMemberAlerts()
                                 ' Each list comes from its own service call rather than sharing
                                 ' one result.
-                                frm.AlertListItems() = ParticipantServicesAgent.GetMemberAlerts(memberStateWicId, HouseholdId)
-                                frm.TempAlertListItems() = ParticipantServicesAgent.GetMemberAlerts(memberStateWicId, HouseholdId)
+                                frm.AlertListItems() = Instance.ParticipantServicesAgent().GetMemberAlerts(memberStateWicId, HouseholdId)
+                                frm.TempAlertListItems() = Instance.ParticipantServicesAgent().GetMemberAlerts(memberStateWicId, HouseholdId)
                                 frm.ShowDialog()
                                 frm.Dispose()
                             Else
@@ -305,7 +305,7 @@ Public Class frmParticipantOnSite
                         If ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Read, WIC.Security.FeatureTypeEnum.CriticalParticipantAlertsSummary) Then
                             ' The CPA review runs for the form's own participant whatever
                             ' ToggleOnSite returned, checked or not.
-                            currentParticipant = ParticipantServicesAgent.GetParticipant(memberStateWicId)
+                            currentParticipant = Instance.ParticipantServicesAgent().GetParticipant(memberStateWicId)
                             If Not currentParticipant.Member Is Nothing Then
                                 Dim review As New CpaReview(currentParticipant)
                                 memberAlerts = review.GetAlerts()
@@ -426,7 +426,7 @@ Public Class frmParticipantOnSite
         dgParticipant.AutoGenerateColumns = False
 
         Dim members As New WIC.Participant.MemberListItems
-        members = ParticipantServicesAgent().GetMemberListItems(_householdId)
+        members = Instance.ParticipantServicesAgent().GetMemberListItems(_householdId)
 
         Dim memberListItemsNew As New WIC.Participant.MemberListItems
         For Each member As WIC.Participant.MemberListItem In members
@@ -441,7 +441,7 @@ Public Class frmParticipantOnSite
                     Dim cert As WIC.Participant.Certification = Nothing
 
                     Dim tempParticipant As New WIC.Participant.Participant
-                    tempParticipant = ParticipantServicesAgent.GetParticipant(member.StateWicId)
+                    tempParticipant = Instance.ParticipantServicesAgent().GetParticipant(member.StateWicId)
 
                     If Not tempParticipant Is Nothing AndAlso Not tempParticipant.Certifications Is Nothing AndAlso _
                       tempParticipant.Certifications.Count > 0 Then

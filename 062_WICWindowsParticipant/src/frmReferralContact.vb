@@ -416,9 +416,9 @@ Public Class frmReferralContact
                     Me.CtlReferralProgramsSelected.ReferralItems.Remove(foundItems(0))
 
                     searchFilters = New Filters
-                    searchFilters.Add(New Filter("ProgramId", OperatorType.Equal, foundItems(0).ProgramId), ComparerType.[And])
-                    searchFilters.Add(New Filter("OrganizationId", OperatorType.Equal, foundItems(0).OrganizationId), ComparerType.[And])
-                    searchFilters.Add(New Filter("ProgramLevel", OperatorType.Equal, foundItems(0).ProgramLevel), ComparerType.[And])
+                    searchFilters.Add(New Filter("ProgramId", OperatorType.Equal, foundItems.Item(0).ProgramId), ComparerType.[And])
+                    searchFilters.Add(New Filter("OrganizationId", OperatorType.Equal, foundItems.Item(0).OrganizationId), ComparerType.[And])
+                    searchFilters.Add(New Filter("ProgramLevel", OperatorType.Equal, foundItems.Item(0).ProgramLevel), ComparerType.[And])
                     Dim tmp As ReferralContactListItems = CType(CType(Me.mSelectedReferrals, BusinessObjectCollection).Search(searchFilters), ReferralContactListItems)
 
                     Me.mSelectedReferrals.Remove(tmp(0))

@@ -1,5 +1,5 @@
 Imports WIC.Windows.Reporting
-Imports WIC.Windows.Forms
+Imports WIC.Windows.Common
 Imports WIC.Reporting
 Imports WIC.Common
 Imports WIC.Shared.Security
@@ -391,7 +391,7 @@ Public Class frmReportDialogAgencyClinicDateRange
    ''' </summary>
    Private Sub GeneratePeerCounselorPrenatalReferralReport(ByVal ReportBy As StateOfficeReportEnum)
       Dim strAgencyId As String
-      Dim mPeerCounselorReferrals As New PeerCounselorReferrals
+      Dim mPeerCounselorReferrals As New WIC.Breastfeeding.PeerCounselorReferrals
       Dim mReportParameters As ReportParameter()
       Dim mReportParameter As New ReportParameter
 

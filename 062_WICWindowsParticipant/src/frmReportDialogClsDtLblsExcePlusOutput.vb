@@ -28,8 +28,8 @@ Partial Public Class frmReportDialogClsDtLblsExcePlusOutput
     ''' These initializers read CurrentStaffMember when the form is constructed, before Load
     ''' runs. LoggedClinicId can replace the clinic id afterwards.
     ''' </summary>
-    Private mAgencyID As String = CurrentStaffMember.Location.AgencyId()
-    Private mClinicID As String = CurrentStaffMember.Location.ClinicId()
+    Private mAgencyID As String = ApplicationManager.CurrentStaffMember.Location.AgencyId()
+    Private mClinicID As String = ApplicationManager.CurrentStaffMember.Location.ClinicId()
     Private mReportName As String
     Private mStaffMemberName As String
     Private mDataGreaterThanToday As Boolean = False
@@ -262,8 +262,8 @@ Partial Public Class frmReportDialogClsDtLblsExcePlusOutput
         Try
             ' Staff at the state office agency pass String.Empty instead of their own agency
             ' id.
-            If CurrentStaffMember.Location.AgencyId <> StateOfficeAgencyId() Then
-                CtlAvailableClinics1.LoadLocalClinics(CurrentStaffMember.Location.AgencyId())
+            If ApplicationManager.CurrentStaffMember.Location.AgencyId <> StateOfficeAgencyId() Then
+                CtlAvailableClinics1.LoadLocalClinics(ApplicationManager.CurrentStaffMember.Location.AgencyId())
             Else
                 CtlAvailableClinics1.LoadLocalClinics(String.Empty)
             End If

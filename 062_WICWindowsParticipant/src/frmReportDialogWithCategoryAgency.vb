@@ -389,7 +389,7 @@ Public Class frmReportDialogWithCategoryAgency
             mReportType = StateOfficeReportEnum.All
             cboAgency.SelectedIndex = -1
             cboAgency.Enabled = False
-            mReportBy = Reporting.ReportBy.All
+            mReportBy = StateOfficeReportEnum.All
 
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
@@ -404,7 +404,7 @@ Public Class frmReportDialogWithCategoryAgency
             CtlReportDestination.rdoDisplayOnScreen.Enabled = True
             cboAgency.Enabled = True
             mReportType = StateOfficeReportEnum.Agency
-            mReportBy = Reporting.ReportBy.Agency
+            mReportBy = StateOfficeReportEnum.Agency
 
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
@@ -420,7 +420,7 @@ Public Class frmReportDialogWithCategoryAgency
             cboAgency.SelectedIndex = -1
             cboAgency.Enabled = False
             mReportType = StateOfficeReportEnum.State
-            mReportBy = Reporting.ReportBy.State
+            mReportBy = StateOfficeReportEnum.State
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
         Finally

@@ -207,7 +207,7 @@ Public Class frmReportDialogWithReportByAgency
             ' rdoAgency_Click are not applied at load.
             rdoAgency.Checked = True
 
-            dataTranslator.fromXML(ServiceInstance.SystemServices().GetProcessControlInfo, procControl)
+            dataTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.SystemServices().GetProcessControlInfo, procControl)
             ' TwoMonth lists only March and September (ExternalID 3 and 9). SixMonth lists 3, 6, 9
             ' and 12. Any other value lists all months.
             If (ReportFrom = MonthFrequencyEnum.TwoMonth) Then

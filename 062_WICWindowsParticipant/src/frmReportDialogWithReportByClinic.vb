@@ -272,7 +272,7 @@ Public Class frmReportDialogWithReportByClinic
 
             Dim p As ProcessControl = New ProcessControl
             Dim t As Translator = New Translator()
-            t.fromXML(ServiceInstance.SystemServices.GetProcessControlInfo(), CType(p, DRALENIA.BPDS.BusinessObject))
+            t.fromXML(WIC.ServiceAgents.ServiceInstance.SystemServices.GetProcessControlInfo(), CType(p, DRALENIA.BPDS.BusinessObject))
 
             ' LoadMonth reads mProcssControlCurrentDate for its default month, so this
             ' assignment has to come before it.
@@ -289,7 +289,7 @@ Public Class frmReportDialogWithReportByClinic
 
             ' Check whether Grantees are enabled in 99
             'Jira 573 - UAT 585: EBT printing by Grantee
-            Dim GranteeXML As String = ServiceInstance.SystemServices.GetGrantee()
+            Dim GranteeXML As String = WIC.ServiceAgents.ServiceInstance.SystemServices.GetGrantee()
             ' A grantee response shorter than 60 characters is taken to mean no grantees are
             ' set up. mIncludeGrantees then stays False for the rest of this dialog. That
             ' hides the grantee scope, skips its validation and drops the grantee columns from
@@ -551,7 +551,7 @@ Public Class frmReportDialogWithReportByClinic
         Try
             Dim clinics As New GranteeClinics()
             Dim GranteeClinicsXml As String = String.Empty
-            GranteeClinicsXml = ServiceInstance.SystemServices.GetAllGranteeClinics()
+            GranteeClinicsXml = WIC.ServiceAgents.ServiceInstance.SystemServices.GetAllGranteeClinics()
 
             trans = New Translator
             trans.fromXML(GranteeClinicsXml, clinics)
@@ -630,7 +630,7 @@ Public Class frmReportDialogWithReportByClinic
         RemoveHandler cboGrantee.SelectedIndexChanged, AddressOf cboGrantee_SelectedIndexChanged
         Dim oGranteeCol As WIC.Utilities.Grantee = New WIC.Utilities.Grantee(New WIC.Utilities.dsGrantee())
         Try
-            Dim strgrantee As String = ServiceInstance.SystemServices.GetGrantee()
+            Dim strgrantee As String = WIC.ServiceAgents.ServiceInstance.SystemServices.GetGrantee()
 
             'Ensure string is Well formed XML
             Dim _dataTranslator As DataSetTranslator = New DataSetTranslator()

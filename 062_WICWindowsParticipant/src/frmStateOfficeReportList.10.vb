@@ -518,7 +518,7 @@ Partial Public Class frmStateOfficeReportList
                 ReportManager.SendReportToPrinter(ds, RptArr, reportpath)
             ElseIf lFormDialog.ReportDestination = OutputDestination.File Then
                 'Sending Report to File
-                ReportManager.SendReportToFile(ds, RptArr, reportpath)
+                ReportManager.SendReportToFile(ds, RptArr, reportpath, OutputFileFormat.PDFFile)
             ElseIf lFormDialog.ReportDestination = OutputDestination.Viewer Then
                 ReportManager.SendReportToViewer _
                     (ds, RptArr, reportpath, , "Reported Participation WIC- Monthly Undplicated")

@@ -54,7 +54,7 @@ Partial Public Class frmStateOfficeReportList
                         endDate = .EndDate
                     End With
 
-                    surveyXml = ServiceInstance.CaseLoadServices.GetSurveyResults(startDate, endDate)
+                    surveyXml = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GetSurveyResults(startDate, endDate)
                     ' An empty response skips translation, and the report is still produced from
                     ' the empty collection.
                     If surveyXml <> "" Then xmlTranslator.fromXML(surveyXml, surveyItems)
@@ -135,7 +135,7 @@ Partial Public Class frmStateOfficeReportList
                     currDate = formGenerateReport.Curr_CCYYMM
                     'Return data from Database and store it into Dataset
                     clinicActivityXml = String.Empty
-                    clinicActivityXml = ServiceInstance.CaseLoadServices.LoadClinicActivity(formGenerateReport.Month, formGenerateReport.Year)
+                    clinicActivityXml = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.LoadClinicActivity(formGenerateReport.Month, formGenerateReport.Year)
 
                     Dim dsTranslator As New DataSetTranslator
                     ' The raw response is checked before ReadXml parses it into the typed dataset.
@@ -253,9 +253,9 @@ Partial Public Class frmStateOfficeReportList
                         ' Load the data from the server into the selected business collection
                         Select Case .ReportType
                             Case ReportTypeEnum.Summary
-                                summaryXml = ServiceInstance.CaseLoadServices.GetMonthlyTerminationSummaryItems(.AgencyID, .ClinicID, .SelectedMonth, .SelectedYear)
+                                summaryXml = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GetMonthlyTerminationSummaryItems(.AgencyID, .ClinicID, .SelectedMonth, .SelectedYear)
                             Case ReportTypeEnum.Detail
-                                detailXml = ServiceInstance.CaseLoadServices.GetMonthlyTerminationDetailItems(.AgencyID, .ClinicID, .SelectedMonth, .SelectedYear)
+                                detailXml = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GetMonthlyTerminationDetailItems(.AgencyID, .ClinicID, .SelectedMonth, .SelectedYear)
                         End Select
                     End With
 
@@ -350,7 +350,7 @@ Partial Public Class frmStateOfficeReportList
                 formGenerateReport.HelpNameSpace = GetHelpPath(HelpIntegration.MainExecutableEnum.StateOffice, HelpIntegration.MainExecutableModeEnum.Participant)
 
                 If formGenerateReport.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                    incomeGuidelineItemsXML = ServiceInstance.CaseLoadServices.GetIncomeGuidelineItems(formGenerateReport.SelectedYear)
+                    incomeGuidelineItemsXML = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GetIncomeGuidelineItems(formGenerateReport.SelectedYear)
                     If incomeGuidelineItemsXML <> "" Then xmlTranslator.fromXML(incomeGuidelineItemsXML, IncomeGuidelineItems)
 
                     ' An empty response leaves the collection empty, which leads to the message
@@ -410,7 +410,7 @@ Partial Public Class frmStateOfficeReportList
 
                     ' The report heading goes to the service, and the report parameters come back
                     ' inside the ReportData along with the rows instead of being built here.
-                    reportDataXml = ServiceInstance.CaseLoadServices.GetUnduplicateEnrollmentYearlyReportData(ServiceAgents.CaseLoadServices.InvokedFromTypeEnum.StateOffice, formGenerateReport.SelectedMonth, formGenerateReport.SelectedYear, formGenerateReport.AgencyId, formGenerateReport.ReportType, BusinessRules.GetReportHeading())
+                    reportDataXml = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GetUnduplicateEnrollmentYearlyReportData(WIC.Common.InvokedFromTypeEnum.StateOffice, formGenerateReport.SelectedMonth, formGenerateReport.SelectedYear, formGenerateReport.AgencyId, formGenerateReport.ReportType, BusinessRules.GetReportHeading())
                     xmlTranslator.fromXML(reportDataXml, reportInfo)
 
                     With formGenerateReport.CtlReportDestination
@@ -451,7 +451,7 @@ Partial Public Class frmStateOfficeReportList
 
                     ' Same pattern as the enrollment report: the service call receives the
                     ' heading, and parameters are returned with the data.
-                    reportDataXml = ServiceInstance.CaseLoadServices.GetReportedPaticipantionUndupYearlyReportData(ServiceAgents.CaseLoadServices.InvokedFromTypeEnum.StateOffice, formGenerateReport.SelectedMonth, formGenerateReport.SelectedYear, formGenerateReport.AgencyId, formGenerateReport.ReportType, BusinessRules.GetReportHeading())
+                    reportDataXml = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GetReportedPaticipantionUndupYearlyReportData(WIC.Common.InvokedFromTypeEnum.StateOffice, formGenerateReport.SelectedMonth, formGenerateReport.SelectedYear, formGenerateReport.AgencyId, formGenerateReport.ReportType, BusinessRules.GetReportHeading())
                     xmlTranslator.fromXML(reportDataXml, reportInfo)
 
                     With formGenerateReport.CtlReportDestination
@@ -519,20 +519,20 @@ Partial Public Class frmStateOfficeReportList
                         ' agency selected, reportLevel stays 0.
                         If (.cboAgency.SelectedIndex > -1) And .rdoAgency.Checked Then
                             agencyKey = CStr(.cboAgency.SelectedValue)
-                            reportLevel = CInt((WIC.ServiceAgents.CaseLoadServices.StateOfficeReportEnum.AgencyLevel))
+                            reportLevel = CInt((WIC.Common.StateOfficeReportEnum.AgencyLevel))
                         End If
 
                         If .rdoState.Checked Then
-                            reportLevel = CInt((WIC.ServiceAgents.CaseLoadServices.StateOfficeReportEnum.StateLevel))
+                            reportLevel = CInt((WIC.Common.StateOfficeReportEnum.StateLevel))
                         End If
 
                         If .rdoAll.Checked Then
-                            reportLevel = CInt((WIC.ServiceAgents.CaseLoadServices.StateOfficeReportEnum.Both))
+                            reportLevel = CInt((WIC.Common.StateOfficeReportEnum.Both))
                         End If
 
                     End With
                     ' agencyKey is empty unless agency level was chosen with an agency selected.
-                    redeemedXml = ServiceInstance.CaseLoadServices.GetRdmdParticipationPrioritySummaryReportData(selectedYearMonth, invokedFrom, agencyKey, reportLevel)
+                    redeemedXml = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GetRdmdParticipationPrioritySummaryReportData(selectedYearMonth, invokedFrom, agencyKey, reportLevel)
                     xmlTranslator.fromXML(redeemedXml, reportInfo)
 
                     If formGenerateReport.OutputDestination = MaxReportType Then

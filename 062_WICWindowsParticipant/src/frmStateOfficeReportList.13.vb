@@ -27,7 +27,7 @@ Imports WIC.Windows.FoodInstruments
 
 Partial Public Class frmStateOfficeReportList
     Inherits DRALENIA.BPDS.Windows.Forms.Form
-    Private Const EBTIssuanceReconciliationReportSubItemText1 As String = "Generate the " & EBTIssuanceReconciliationReportText
+
 
 #Region " SO - Participant Reports"
 

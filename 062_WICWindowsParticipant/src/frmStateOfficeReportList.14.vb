@@ -89,7 +89,7 @@ Partial Public Class frmStateOfficeReportList
                ext = "Details"
                monthly = False
             End If
-            result = ServiceInstance.FoodInstrumentServices().LoadBankReconciliationControl(rptStartDate, rptEndDate, monthly)
+            result = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().LoadBankReconciliationControl(rptStartDate, rptEndDate, monthly)
 
             Dim dtl As New DataSetTranslator
             ' This must run before ReadXml so the returned string is checked before it is
@@ -137,9 +137,9 @@ Partial Public Class frmStateOfficeReportList
 
             Select Case ReportDialog.CtlReportDestination1.OutputDestination
                Case WIC.Reporting.OutputDestination.Screen
-                  ReportManager.SendReportToViewer(ds, param, reportpath, Settings.PrinterType.Report, BankReconciliationControlReportText, 1, PaperOrientation.Landscape, False)
+                  ReportManager.SendReportToViewer(ds, param, reportpath, WIC.Shared.Settings.PrinterType.Report, BankReconciliationControlReportText, 1, PaperOrientation.Landscape, False)
                Case WIC.Reporting.OutputDestination.Printer
-                  ReportManager.SendReportToPrinter(ds, param, reportpath, Settings.PrinterType.Report, 1, PaperOrientation.Portrait, DuplexSetting.VerticalDuplex)
+                  ReportManager.SendReportToPrinter(ds, param, reportpath, WIC.Shared.Settings.PrinterType.Report, 1, PaperOrientation.Portrait, DuplexSetting.VerticalDuplex)
                Case WIC.Reporting.OutputDestination.File
                   ReportManager.SendReportToFile(ds, param, reportpath, OutputFileFormat.PDF, "")
             End Select
@@ -172,7 +172,7 @@ Partial Public Class frmStateOfficeReportList
             rptStartDate = ReportDialog.uccFrom.Text
             rptEndDate = ReportDialog.uccTo.Text
 
-            result = ServiceInstance.FoodInstrumentServices().GetOverpricedChecks(rptStartDate, rptEndDate)
+            result = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().GetOverpricedChecks(rptStartDate, rptEndDate)
 
             Dim dtl As New DataSetTranslator
             dtl.CheckForException(result)
@@ -271,9 +271,9 @@ Partial Public Class frmStateOfficeReportList
 
                Select Case ReportDialog.CtlReportDestinationWithExcel1.OutputDestination
                   Case WIC.Reporting.OutputDestination.Screen
-                     ReportManager.SendReportToViewer(ds, param, reportpath, Settings.PrinterType.Report, "Overpriced Checks", 1, PaperOrientation.Landscape, False)
+                     ReportManager.SendReportToViewer(ds, param, reportpath, WIC.Shared.Settings.PrinterType.Report, "Overpriced Checks", 1, PaperOrientation.Landscape, False)
                   Case WIC.Reporting.OutputDestination.Printer
-                     ReportManager.SendReportToPrinter(ds, param, reportpath, Settings.PrinterType.Report, 1, PaperOrientation.Portrait, DuplexSetting.VerticalDuplex)
+                     ReportManager.SendReportToPrinter(ds, param, reportpath, WIC.Shared.Settings.PrinterType.Report, 1, PaperOrientation.Portrait, DuplexSetting.VerticalDuplex)
                   Case WIC.Reporting.OutputDestination.File
                      ReportManager.SendReportToFile(ds, param, reportpath, OutputFileFormat.PDF, "")
                End Select
@@ -593,11 +593,11 @@ Partial Public Class frmStateOfficeReportList
             ' Any destination other than printer, file or screen is written out as an Excel
             ' file.
             If reportDlg.CtlReportDestination1.OutputDestination = OutputDestination.Printer Then
-               ReportManager.SendReportToPrinter(ds, param1, reportpath, Settings.PrinterType.Report, 1, PaperOrientation.Landscape, DuplexSetting.VerticalDuplex)
+               ReportManager.SendReportToPrinter(ds, param1, reportpath, WIC.Shared.Settings.PrinterType.Report, 1, PaperOrientation.Landscape, DuplexSetting.VerticalDuplex)
             ElseIf reportDlg.CtlReportDestination1.OutputDestination = OutputDestination.File Then
                ReportManager.SendReportToFile(ds, param1, reportpath, OutputFileFormat.PDF, "")
             ElseIf reportDlg.CtlReportDestination1.OutputDestination = OutputDestination.Screen Then
-               ReportManager.SendReportToViewer(ds, param1, reportpath, Settings.PrinterType.Report, "Year-to-Date Participation and Outlays", 1, PaperOrientation.Landscape, False)
+               ReportManager.SendReportToViewer(ds, param1, reportpath, WIC.Shared.Settings.PrinterType.Report, "Year-to-Date Participation and Outlays", 1, PaperOrientation.Landscape, False)
             Else
                ReportManager.SendReportToFile(ds, param1, reportpath, OutputFileFormat.Excel, "")
 

@@ -58,7 +58,7 @@ Partial Public Class frmStateOfficeReportList
                 Dim outsideAgencyItemsXML As String
 
                 outsideAgencyItemsXML = _
-                    ServiceInstance.FoodInstrumentServices.GetListOfPaidItemsWithoutIssuanceMN( _
+                    WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.GetListOfPaidItemsWithoutIssuanceMN( _
                     dlg.cboMonth.SelectedValue, Convert.ToInt32(dlg.nudYear.Value))
 
                 Dim dt As New WIC.Common.DataSetTranslator
@@ -159,7 +159,7 @@ Partial Public Class frmStateOfficeReportList
 
             Dim Results As New FormulaUsageListItems
             Dim xmlResults As String
-            xmlResults = ServiceInstance.CaseLoadServices.GetFormualUsageItems(dlg.AgencyId, dlg.ClinicId, dlg.WicStatusCode, _
+            xmlResults = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GetFormualUsageItems(dlg.AgencyId, dlg.ClinicId, dlg.WicStatusCode, _
                                                                                            dlg.Formula, dlg.Month, dlg.Year)
 
             ' A blank reply leaves Results as an empty collection, and the report is still
@@ -255,7 +255,7 @@ Partial Public Class frmStateOfficeReportList
             If dlg.ShowDialog() = DialogResult.OK Then
                 With dlg
                     Dim t As New Translator
-                    Dim XML As String = ServiceInstance.CaseLoadServices.GetEnrolledVsCaseloadAssignedItems(.Month, .Year)
+                    Dim XML As String = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GetEnrolledVsCaseloadAssignedItems(.Month, .Year)
                     ' An empty reply leaves the report collection empty, and output is still
                     ' produced with no rows.
                     If XML <> "" Then
@@ -353,7 +353,7 @@ Partial Public Class frmStateOfficeReportList
 
                 outsideAgencyItemsXML = String.Empty
 
-                outsideAgencyItemsXML = ServiceInstance.CaseLoadServices.LoadReportedParticipationVsCaseloadAssigned(dlg.Month, dlg.Year)
+                outsideAgencyItemsXML = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.LoadReportedParticipationVsCaseloadAssigned(dlg.Month, dlg.Year)
 
                 Dim dt As New WIC.Common.DataSetTranslator
                 ' Checked before parsing so that an error in the reply is raised before
@@ -596,9 +596,9 @@ Partial Public Class frmStateOfficeReportList
 
                 ' Passing InvokedFromTypeEnum.Agency tells the service which caller built the
                 ' request; the agency chosen in the dialog is sent alongside it.
-                reportXml = ServiceInstance.CaseLoadServices.GenerateRedeemedHighRiskPriority(dlg.cboMonth.SelectedValue, _
+                reportXml = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GenerateRedeemedHighRiskPriority(dlg.cboMonth.SelectedValue, _
                                                            Convert.ToInt32(dlg.nudYear.Value), dlg.AgencyId, dlg.ReportType, _
-                                                           CaseLoadServices.InvokedFromTypeEnum.Agency)
+                                                           WIC.Common.InvokedFromTypeEnum.Agency)
 
                 t.fromXML(reportXml, rptParams)
 

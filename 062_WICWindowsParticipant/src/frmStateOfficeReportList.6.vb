@@ -419,7 +419,7 @@ Partial Public Class frmStateOfficeReportList
                     ' The period comes straight from cboMonth and nudYear, and two arguments are
                     ' passed as String.Empty. Monthly frequency is passed here as well as set on
                     ' the dialog, so keep the two in step.
-                    Dim result As String = ServiceInstance.CaseLoadServices.GenerateHighRiskOutReach(CInt(xObj.cboMonth.SelectedValue), xObj.nudYear.Value, String.Empty, xObj.AgencyId(), String.Empty, xObj.ReportType, MonthFrequencyEnum.Monthly, CaseLoadServices.InvokedFromTypeEnum.Report)
+                    Dim result As String = ServiceInstance.CaseLoadServices.GenerateHighRiskOutReach(CInt(xObj.cboMonth.SelectedValue), xObj.nudYear.Value, String.Empty, xObj.AgencyId(), String.Empty, xObj.ReportType, MonthFrequencyEnum.Monthly, WIC.Common.InvokedFromTypeEnum.Report)
                     ' ReportData carries its own rows, parameters and report name. Unlike the
                     ' other reports, this one builds no parameters locally and does not check for
                     ' an empty result before sending.

@@ -63,7 +63,7 @@ Partial Public Class frmStateOfficeReportList
 
           ' Inside the With block, .AgencyId, .SelectedMonth and .SelectedYear are read from
           ' dlg.
-          Dim strResults As String = ServiceInstance.CaseLoadServices.GetMigrantReportItems _
+          Dim strResults As String = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.GetMigrantReportItems _
                                         (.AgencyId, .SelectedMonth, .SelectedYear, reportType, isEnrollment)
           ' Fills objReportTypeItems in place. Every output branch below passes that same
           ' collection.
@@ -177,7 +177,7 @@ Partial Public Class frmStateOfficeReportList
       du = 0
 
       strReturnData = String.Empty
-      strReturnData = ServiceInstance.CaseLoadServices.LoadRptdParticipationWicUnDuplicated _
+      strReturnData = WIC.ServiceAgents.ServiceInstance.CaseLoadServices.LoadRptdParticipationWicUnDuplicated _
                           (dlg.Month, dlg.Year, False)
 
       Dim dsDtTran As New DataSetTranslator

@@ -69,7 +69,7 @@ Partial Public Class frmStateOfficeReportList
                                                                                         dlg.ClinicId,
                                                                                         dlg.ReportType,
                                                                                         2,
-                                                                                        WIC.ServiceAgents.CaseLoadServices.InvokedFromTypeEnum.WindowsClient)
+                                                                                        WIC.Common.InvokedFromTypeEnum.WindowsClient)
                     trans.fromXML(xmlText, rpt)
                 End With
 

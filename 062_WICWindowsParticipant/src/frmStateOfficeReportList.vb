@@ -514,4 +514,151 @@ Partial Public Class frmStateOfficeReportList
         MyBase.Dispose(disposing)
     End Sub 'Dispose
 
+#Region " Report list helpers "
+
+    ''' <summary>
+    ''' The title and description of the state office variant of the mid-certification report,
+    ''' from the resource manager.
+    ''' </summary>
+    Private Sub GetReportStrings()
+        MidCertificationAssessmentText = WIC.Common.ResourceManager.GetReportTitle(CrystalReportTypeEnum.CROneToOneParticipation)
+        MidCertificationAssessmentSubItemText = WIC.Common.ResourceManager.GetReportDescription(CrystalReportTypeEnum.CROneToOneParticipation)
+    End Sub
+
+    ''' <summary>
+    ''' The agency's name from the local reference data; empty when no agency has the id.
+    ''' </summary>
+    Private Function GetAgencyName(ByVal agencyId As String) As String
+        Dim agencies As New WIC.Utilities.Agencies
+        Dim lrd As New WIC.LocalCache.LocalReferenceData
+        Dim agencyFilters As New Filters
+        lrd.GetData(WIC.LocalCache.LocalReferenceData.TableEnum.Agencies, WIC.Utilities.Mapping.AgencyMapping.GetMappings(), agencies, Nothing, False)
+        agencyFilters.Add(New Filter("AgencyId", OperatorType.Equal, agencyId), ComparerType.And)
+        Dim found As WIC.Utilities.Agencies = CType(agencies.Search(agencyFilters), WIC.Utilities.Agencies)
+        If found.Count > 0 Then
+            Return found.Item(0).Name
+        End If
+        Return String.Empty
+    End Function
+
+    ''' <summary>
+    ''' The county's name from the local reference data; empty when no county has the code.
+    ''' </summary>
+    Private Function GetCountyName(ByVal countyCode As String) As String
+        Dim counties As New WIC.Utilities.Counties
+        Dim lrd As New WIC.LocalCache.LocalReferenceData
+        Dim countyFilters As New Filters
+        lrd.GetData(WIC.LocalCache.LocalReferenceData.TableEnum.County, WIC.Utilities.Mapping.CountyMapping.GetMappings(), counties, Nothing, False)
+        countyFilters.Add(New Filter("CountyCode", OperatorType.Equal, countyCode))
+        Dim found As WIC.Utilities.Counties = CType(counties.Search(countyFilters), WIC.Utilities.Counties)
+        If found.Count > 0 Then
+            Return found.Item(0).Name
+        End If
+        Return String.Empty
+    End Function
+
+    ''' <summary>
+    ''' True when any service site of the local reference data can issue EBT benefits.
+    ''' </summary>
+    Private Function AnyEBTClinics() As Boolean
+        Dim lrd As New WIC.LocalCache.LocalReferenceData
+        Dim serviceSites As New WIC.Utilities.ServiceSites
+        lrd.GetData(WIC.LocalCache.LocalReferenceData.TableEnum.ServiceSite, WIC.Utilities.Mapping.ServiceSiteMapping.GetMappings(), serviceSites, Nothing, False)
+        For Each serviceSite As WIC.Utilities.ServiceSite In serviceSites
+            If serviceSite.CanIssueEbt Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' True when any service site of the local reference data issues by direct distribution.
+    ''' </summary>
+    Private Function AnyDirectDistributionSites() As Boolean
+        Dim lrd As New WIC.LocalCache.LocalReferenceData
+        Dim serviceSites As New WIC.Utilities.ServiceSites
+        lrd.GetData(WIC.LocalCache.LocalReferenceData.TableEnum.ServiceSite, WIC.Utilities.Mapping.ServiceSiteMapping.GetMappings(), serviceSites, Nothing, False)
+        For Each serviceSite As WIC.Utilities.ServiceSite In serviceSites
+            If serviceSite.CanIssueDistributionLists Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' The referrals made from WIC to outside agencies, for the agency's clinics and dates chosen.
+    ''' </summary>
+    Private Sub GenerateReferralReport()
+        Dim reportDialog As New frmReportDialogWithDateRange()
+        reportDialog.ShowAvailableClinics = True
+        reportDialog.ShowNoticeType = False
+        reportDialog.Text = "Generate Referrals Report"
+        reportDialog.CheckFromDateGreaterThanToday = True
+        reportDialog.CheckToDateGreaterThanToday = True
+        reportDialog.CtlAvailableClinics.LoadLocalClinics(mAgencyID)
+        Try
+            If reportDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                Dim clinics As String() = reportDialog.SelectedClinicIds.Split(","c)
+                Dim items As WIC.Participant.ReferralContactReportListItems = ServiceAgents.Instance.ParticipantServicesAgent.GetReferrals(mAgencyID, clinics, reportDialog.StartDate, reportDialog.EndDate)
+                Dim reportParams As WIC.Reporting.ReportParameter() = New WIC.Reporting.ReportParameter() { _
+                    New WIC.Reporting.ReportParameter("parReportHeading", "Referrals From WIC To Outside Agencies"), _
+                    New WIC.Reporting.ReportParameter("parReportSubHeading", reportDialog.StartDate.ToString("MM/dd/yyyy") & " - " & reportDialog.EndDate.ToString("MM/dd/yyyy")), _
+                    New WIC.Reporting.ReportParameter("parSystemName", System.Environment.MachineName), _
+                    New WIC.Reporting.ReportParameter("parUserName", mUserName), _
+                    New WIC.Reporting.ReportParameter("parAgency", mAgencyID & " - " & GetAgencyName(mAgencyID))}
+                Dim definition As New ReferralReportDefinition(items, reportParams, ApplicationMode.amStateOffice)
+                Select Case reportDialog.ReportDestination
+                    Case WIC.Reporting.OutputDestination.Printer
+                        ReportManager.SendReportToPrinter(definition, WIC.Shared.Settings.PrinterType.Report, 1, WIC.Reporting.PaperOrientation.Portrait, WIC.Reporting.DuplexSetting.Simplex)
+                    Case WIC.Reporting.OutputDestination.File
+                        ReportManager.SendReportToFile(definition, WIC.Reporting.OutputFileFormat.PDF, Nothing)
+                    Case Else
+                        ReportManager.SendReportToViewer(definition, WIC.Shared.Settings.PrinterType.Report, 1, WIC.Reporting.PaperOrientation.Portrait, False)
+                End Select
+            End If
+        Finally
+            reportDialog.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The breast pump and supplies reports share frmBreastpumpIssuanceReportDialog; the report
+    ''' type set on it picks the report it makes.
+    ''' </summary>
+    Private Sub ShowBreastpumpReport(ByVal title As String, ByVal reportType As WIC.Breastfeeding.BreastpumpReportTypeEnum)
+        Dim dialog As New frmBreastpumpIssuanceReportDialog
+        Try
+            dialog.Text = title
+            dialog.StaffMemberName = mUserName
+            dialog.BreastpumpReportTypeEnum = reportType
+            dialog.ShowDialog()
+        Finally
+            dialog.Dispose()
+        End Try
+    End Sub
+
+    Private Sub GenerateBreastpumpIssuanceReport()
+        ShowBreastpumpReport("Generate Breastpump Issuance Report", WIC.Breastfeeding.BreastpumpReportTypeEnum.BreastPumpIssuanceList)
+    End Sub
+
+    Private Sub GenerateBreastfeedingSuppliesIssuanceReport()
+        ShowBreastpumpReport("Generate Breastfeeding Supplies Issuance Report", WIC.Breastfeeding.BreastpumpReportTypeEnum.InventoryClinicQuantity)
+    End Sub
+
+    Private Sub GenerateBreastpumpIssuanceToBreastfeedingCounselors()
+        ShowBreastpumpReport("Generate Breastpump Issuance to Breastfeeding Counselors Report", WIC.Breastfeeding.BreastpumpReportTypeEnum.BreastPumpIssuanceToBreastfeedingCounselorsList)
+    End Sub
+
+    Private Sub GenerateBreastpumpsReturnedToManufacturerReport()
+        ShowBreastpumpReport("Generate Breastpumps Returned to Manufacturer Report", WIC.Breastfeeding.BreastpumpReportTypeEnum.BreastPumpsReturnedToManufacturer)
+    End Sub
+
+    Private Sub GenerateBreastpumpsLoanedToLocationsReport()
+        ShowBreastpumpReport("Generate Breastpumps Loaned to Locations Report", WIC.Breastfeeding.BreastpumpReportTypeEnum.BreastpumpsOnLoanList)
+    End Sub
+
+#End Region
+
 End Class

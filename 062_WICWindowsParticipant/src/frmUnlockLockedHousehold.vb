@@ -51,12 +51,12 @@ Public Class frmUnlockLockedHousehold
         Dim helpFileName As String = "Clinic"
 
         ' Get help file name based on application mode
-        Select Case Common.Utilities.ApplicationMode
-            Case Common.Utilities.ApplicationModeType.ClinicAdmin
+        Select Case WIC.Common.Utilities.ApplicationMode
+            Case WIC.Common.Utilities.ApplicationModeType.ClinicAdmin
                 helpFileName = "Clinic"
-            Case Common.Utilities.ApplicationModeType.StateAdmin
+            Case WIC.Common.Utilities.ApplicationModeType.StateAdmin
                 helpFileName = "SO"
-            Case Common.Utilities.ApplicationModeType.CAS
+            Case WIC.Common.Utilities.ApplicationModeType.CAS
                 helpFileName = "CAS"
         End Select
 

@@ -88,7 +88,7 @@ Public Class frmVOCCertificationRiskFactors
 
         ' This check does not stop loading; it runs after both lists are filled and only warns the
         ' user.
-        If Participant.Certification.WicStatusCode = WicStatusCode.Infant Then
+        If Participant.Certification.WicStatusCode = Enums.WicStatusCode.Infant Then
 
             ' Require that the certifier put in appropriate breastfeeding code
             If mBreastfeedingCode Is Nothing OrElse mBreastfeedingCode.Trim.Length = 0 Then

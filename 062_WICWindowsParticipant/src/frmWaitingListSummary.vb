@@ -9,7 +9,7 @@ Public Class frmWaitingListSummary
         ' Runs before InitializeComponent and outside any Try, so a failed profile lookup stops
         ' the form from being created; UserProfile later supplies parStaffMember.
         mUserID = CType(WIC.Shared.Security.ApplicationManager.CurrentStaffMember(), System.Security.Principal.IPrincipal).Identity.Name
-        UserProfile = ServiceAgents.Instance().SecurityServicesAgent().GetUserProfile(mUserID)
+        UserProfile = ServiceAgents.Instance.SecurityServicesAgent().GetUserProfile(mUserID)
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
@@ -103,7 +103,7 @@ Public Class frmWaitingListSummary
 
         Try
             ' Get the Waiting List Summary report   
-            vWaitingListSummary = ServiceAgents.Instance().ParticipantServicesAgent().GetWaitingPriorities()
+            vWaitingListSummary = ServiceAgents.Instance.ParticipantServicesAgent().GetWaitingPriorities()
 
             'Check for zero items in the waiting list queued list
             If Not (vWaitingListSummary Is Nothing) AndAlso vWaitingListSummary.Count > 0 Then
@@ -128,9 +128,9 @@ Public Class frmWaitingListSummary
                 parameters(3).Name = "parReportNumber"
                 ' Only caseload and outreach modes get a report number; in any other mode no value
                 ' is assigned here.
-                If (Common.Utilities.ApplicationMode = Common.Utilities.ApplicationModeType.CASELOAD_MODE) Then
+                If (WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.CASELOAD_MODE) Then
                     parameters(3).Value = "CAS004"
-                ElseIf (Common.Utilities.ApplicationMode = Common.Utilities.ApplicationModeType.OUTREACH_MODE) Then
+                ElseIf (WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.OUTREACH_MODE) Then
                     parameters(3).Value = "OPR023"
                 End If
 
@@ -181,7 +181,7 @@ Public Class frmWaitingListSummary
         Dim name As String = String.Empty
 
         Try
-            profile = ServiceAgents.Instance().SystemServicesAgent().GetUserProfile(sa.CurrentUser.UserId)
+            profile = ServiceAgents.Instance.SystemServicesAgent().GetUserProfile(sa.CurrentUser.UserId)
 
             builder.Append(profile.FirstName)
             builder.Append(" ")

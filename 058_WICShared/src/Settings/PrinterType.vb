@@ -27,5 +27,27 @@ Namespace Settings
         CheckFoodInstrumentPrinter = Check
         BenefitPrinting = Check
         Label = Document
+        ANSI_A_SIZE = Report
+        AddressLabelPrinter = Document
+        ClerkReportPrinter = Report
+        Color = Report
+        Copy = Report
+        DEFAULT_PRINTER = Report
+        DotMatrix = Check
+        Epson = Check
+        FoodInstrumentPrinter = Check
+        FullSheet = Report
+        HPLaser = Document
+        HighQuality = Document
+        HighSpeed = Report
+        LETTERHEADPRINTER = Document
+        LaserPrinter = Document
+        Letter = Report
+        RegularPrinter = Report
+        RptReportPrinter = Report
+        State = Report
+        Text = Report
+        Unknown = Report
+        ptLaserPrinter = Document
     End Enum
 End Namespace

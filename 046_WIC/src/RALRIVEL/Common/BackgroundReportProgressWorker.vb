@@ -19,6 +19,7 @@ Public Class BackgroundReportProgressWorker
         GeneratingReport = GetReportData
         LoadingDataFromDatabase = GetReportData
         BuildingReportData = GetReportSummaryData
+        Retrieving = GetReportData
     End Enum
 
     Public Sub New()

@@ -20,6 +20,16 @@ Public Class AddressLabelSettings
         LabelImageWriter = Avery4013
         _5160 = Avery5160
         _5163 = Avery5163
+        ImageWriter2225 = Avery4013
+        ImageWriter3110 = Avery4013
+        ImageWriter5160Labels = Avery5160
+        ImageWriter5163Labels = Avery5163
+        OtherLabels = Avery4013
+        Labels5160 = Avery5160
+        Labels5163 = Avery5163
+        bplt3_3_8thRegularLetter = Avery4013
+        bplt1_2752X1hOneAcrossTwoDown = Avery5160
+        bplt1_1_3rdOnePerPage = Avery5163
     End Enum
 
     'Returns the maximum label count per sheet for a label type 

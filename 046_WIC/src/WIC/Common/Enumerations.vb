@@ -89,6 +89,15 @@ Public Enum MonthFrequencyEnum
     tQuarterly = FourMonths
     SemiAnnual = TwoMonths
     tBiYearly = TwoMonths
+    TwoMonth = TwoMonths
+    SemiAnnually = TwoMonths
+    SixMonth = FourMonths
+    Monthly = AllMonths
+    PCMonth = AllMonths
+    PreviousMonth = AllMonths
+    Varied = AllMonths
+    Year = AllMonths
+    Yearly = AllMonths
 End Enum
 
 Public Enum InvokedFromTypeEnum
@@ -112,6 +121,12 @@ Public Enum InvokedFromTypeEnum
     VISIT = EndOfMonthProcess
     DataManagementView = EndOfMonthProcess
     Vendor = EndOfMonthProcess
+    Agency = UserInterface
+    FromMenu = UserInterface
+    Report = UserInterface
+    StateOffice = UserInterface
+    WIC = UserInterface
+    WindowsClient = UserInterface
 End Enum
 
 Public Enum SQLDBTypeEnum
@@ -186,6 +201,27 @@ Public Enum StateOfficeReportEnum
     [Default] = All
     Statewide = State
     WicFoodCenter = FoodCenter
+    AC = All
+    AG = Agency
+    GT = Grantee
+    LA = Agency
+    ST = State
+    AgencyLevel = Agency
+    StateLevel = State
+    AgencyOffice = Agency
+    AllOffice = All
+    AllStaff = All
+    ByClinic = Clinic
+    ByGrantee = Grantee
+    GranteeReport = Grantee
+    OverallSummary = All
+    Participant = Clinic
+    PrenatalWomenPeerCounselorReferralReport = Clinic
+    ReportingVendor = Clinic
+    TotalAllAgencies = All
+    TotalByAgency = Agency
+    byAll = All
+    AllReport = All
 End Enum
 
 ''' <summary>
@@ -325,6 +361,42 @@ StateOffice = SO_StaffActivity
 MidCertificationAssessmentReportClinic = Clinic_MidCertificationAssessment
 CROneToOneParticipation = SO_MidCertificationAssessment
 GroupClassRoster = Clinic_GroupClassRoster
+    BreastfeedingInitiation = Clinic_BreastfeedingInitiationReport
+    StateBreastfeedingInitiation = SO_BreastfeedingInitiationReport
+    BFInitiationReport = SO_BreastfeedingInitiationReport
+    BvsP_Site = Clinic_ParticipationVsMonthlyEnrollment
+    ParticipationVsMonthlyEnrollment = SO_ParticipationVsMonthlyEnrollment
+    SpecialFormula = Clinic_SpecialFormula
+    DirFoodCenterMonthlyFoodDistributionReport = DD_FoodCenterFoodDistributionReport
+    DirFoodCenterMonthlyFoodDistributionReportWithCalculation = DD_StateFoodDistributionReport
+    DirFoodCenterMonthlyFoodDistributionCumulativeTotalsReport = DD_StateFoodDistributionReport
+    InitialContact = SO_InitialContactReport
+    InitialContactReportClinic = Clinic_InitialContactReport
+    MedicalPrescription = SO_SpecialFormula
+    MedicalPrescriptionInState = SO_MedicalPrescriptionNonFormula
+    MedicalPrescriptionExpirationDate = SO_SpecialFormulaExpirationDate
+    MedicalPrescriptionExpirationDateInState = SO_MedicalPrescriptionNonFormulaExpirationDate
+    MedicalSpecialFormulaMonthly = SO_SpecialFormula
+    MedicalSpecialFormulaCumulative = Clinic_SpecialFormula
+    MedicalSpecialFormulaAmendment = CAS_SpecialFormula
+    MedicalFoodItemsMonthly = SO_MedicalPrescriptionNonFormula
+    MedicalFoodItemsCumulative = Clinic_MedicalPrescriptionNonFormula
+    MedicalFoodItemsAmendment = CAS_MedicalPrescriptionNonFormula
+    WICMedPerscriptDetailsClinic = Clinic_SpecialFormula
+    WICMedicalPrescriptionDetailsClinic = Clinic_MedicalPrescriptionNonFormula
+    WICMedPerscriptExpired = Clinic_SpecialFormulaExpirationDate
+    MedPrescriptExpir30DayPrior = Clinic_MedicalPrescriptionNonFormulaExpirationDate
+    MidCertAssessment = Clinic_MidCertificationAssessment
+    NoShowDetailClinic = Clinic_NoShowAppointment
+    Npara = None
+    Other = None
+    PdfReport = None
+    WraparoundQuarter = None
+    StaffActivityRpt = Clinic_StaffActivity
+    StatewideEducationReport = SO_StatewideEducationReport
+    RiskFactorCertificationsByCategory = SO_NutritionalRiskFactorsAtCertificationByCategory
+    ReportedParticipationList = SO_ReportedParticipationList
+    WicParticipationPerFNS798 = SO_WicParticipationPerFNS798
 End Enum
 
 Public Enum SqlExceptionNumberEnum
@@ -334,5 +406,12 @@ Public Enum SqlExceptionNumberEnum
     ''' </summary>
     PrimaryKeyViolation = 2627
     CustomMessage = 50000
+    ApplicationDefinedException = CustomMessage
+    CVT_Raise_Error = CustomMessage
+    CustomError50000 = CustomMessage
+    MaterialContactFutureDateBreak = CustomMessage
+    DuplicateEntry = PrimaryKeyViolation
+    KeyViolation = PrimaryKeyViolation
+    UniqueIndex = PrimaryKeyViolation
 End Enum
 End Namespace

@@ -7,5 +7,21 @@ Public Enum FormModeTypeEnum
     fmtView
     fmtAdd
     fmtEdit
+    Add = fmtAdd
+    AddMode = fmtAdd
+    AddNew = fmtAdd
+    Create = fmtAdd
+    Insert = fmtAdd
+    Edit = fmtEdit
+    EditMode = fmtEdit
+    Modify = fmtEdit
+    Update = fmtEdit
+    View = fmtView
+    ViewMode = fmtView
+    ViewOnly = fmtView
+    Read = fmtView
+    Lookup = fmtView
+    Searching = fmtView
+    None = fmtView
 End Enum
 End Namespace

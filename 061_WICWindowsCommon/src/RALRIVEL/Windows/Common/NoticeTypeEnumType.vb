@@ -7,5 +7,10 @@ Public Enum NoticeTypeEnumType
     ntLetter
     ntReport
     ntPostCard
+    Letter = ntLetter
+    LargeEnvelope = ntLetter
+    CheckPickupNotice = ntLetter
+    PostCard = ntPostCard
+    WaitingListNotice = ntReport
 End Enum
 End Namespace

@@ -7,5 +7,9 @@ Public Enum ReportTypeEnum
     rtDetail
     rtSummary
     rtBoth
+    Both = rtBoth
+    Detail = rtDetail
+    Details = rtDetail
+    Summary = rtSummary
 End Enum
 End Namespace

@@ -17,5 +17,17 @@ Public Enum SelectionMode
     [Select] = SingleSelect
     Multi = MultiSelect
     None = NoSelect
+    Browse = NoSelect
+    Multiple = MultiSelect
+    CompleteRow = SingleSelect
+    FullRowSingleClicked = SingleSelect
+    Hybrid = SingleSelect
+    NameAddress = SingleSelect
+    Regular = SingleSelect
+    SelectByRow = SingleSelect
+    [Single] = SingleSelect
+    SingleCell = SingleSelect
+    SingleCellSelector = SingleSelect
+    Standard = SingleSelect
 End Enum
 End Namespace

@@ -1,5 +1,5 @@
 Imports WIC.Windows.Participant
-Namespace Global.RALRIVEL.Windows.Participant
+Namespace Global.WIC.Windows.Participant
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmCardDiagnostics
     Inherits DRALENIA.BPDS.Windows.Forms.Form

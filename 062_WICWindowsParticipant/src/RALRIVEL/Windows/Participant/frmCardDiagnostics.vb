@@ -1,30 +1,30 @@
 Imports WIC.Windows.Participant
-Imports RALRIVEL.Common
-Imports RALRIVEL.Participant
-Imports RALRIVEL.ServiceAgents
+Imports WIC.Common
+Imports WIC.Participant
+Imports WIC.ServiceAgents
 Imports DRALENIA.BPDS.Windows.Forms
 
-Namespace Global.RALRIVEL.Windows.Participant
+Namespace Global.WIC.Windows.Participant
 Public Class frmCardDiagnostics
 
-    Private mParticipant As RALRIVEL.Participant.Participant
-    Private mCardHistory As RALRIVEL.Participant.EBTCardHistory
+    Private mParticipant As WIC.Participant.Participant
+    Private mCardHistory As WIC.Participant.EBTCardHistory
     ''' <summary>
     ''' Agency and clinic are read from the current staff member once, when the form is built, and
     ''' are sent with every service call this form makes.
     ''' </summary>
-    Private mAgencyID As String = RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
-    Private mClinicID As String = RALRIVEL.Shared.Security.ApplicationManager.CurrentStaffMember.Location.ClinicId
+    Private mAgencyID As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
+    Private mClinicID As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.ClinicId
 
     ''' <summary>
     ''' Must be set before the form is shown, because Load and both buttons read Household from it
     ''' without a check.
     ''' </summary>
-    Public Property Participant() As RALRIVEL.Participant.Participant
+    Public Property Participant() As WIC.Participant.Participant
         Get
             Return (mParticipant)
         End Get
-        Set(ByVal Value As RALRIVEL.Participant.Participant)
+        Set(ByVal Value As WIC.Participant.Participant)
             mParticipant = Value
         End Set
     End Property
@@ -138,7 +138,7 @@ Public Class frmCardDiagnostics
     End Sub
 
     Private Sub frmCardDiagnostics_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = ResourceManager.Icons
+        Me.Icon = ResourceManager.Icons(ResourceManager.IconResourceLocatorTypeEnum.EBTFunctionIcon)
         ' With no primary cardholder the form closes during Load, so neither button can be used
         ' without one.
         If mParticipant.Household.EbtPrimaryCardholderID.Length = 0 Then
