@@ -1,6 +1,6 @@
 Imports System.Text
 
-Partial Class frmFoodInstrumentDetail
+Partial Public Class frmFoodInstrumentDetail
 
     Public Sub New()
         InitializeComponent()

@@ -269,7 +269,7 @@ Public Class EligibleEstimates
     ''' untyped item. DirectCast throws InvalidCastException if the stored object is not an
     ''' EligibleEstimate.
     ''' </summary>
-    Public Shadows ReadOnly Property Item(ByVal index As Integer) As EligibleEstimate
+    Default Public Shadows ReadOnly Property Item(ByVal index As Integer) As EligibleEstimate
         Get
             Return DirectCast(MyBase.Item(index), EligibleEstimate)
         End Get

@@ -171,7 +171,7 @@ Public Class FiscalYearItems
     ''' untyped item. DirectCast throws InvalidCastException if the stored object is not a
     ''' FiscalYearItem.
     ''' </summary>
-    Public Shadows ReadOnly Property Item(ByVal index As Integer) As FiscalYearItem
+    Default Public Shadows ReadOnly Property Item(ByVal index As Integer) As FiscalYearItem
         Get
             Return DirectCast(MyBase.Item(index), FiscalYearItem)
         End Get

@@ -167,12 +167,12 @@ Partial Public Class frmCertificationGuidedScript
         ' and the icons and risk grid are refreshed before the step opens.
         If mParticipant.WicStatus() = Common.Enums.WicStatusCode.Child OrElse (mParticipant.WicStatus() = Common.Enums.WicStatusCode.Infant AndAlso mParticipant.Child IsNot Nothing AndAlso mParticipant.Child.MotherStateWicId = "") Then
             'get the original participant record from the database                
-            mOriginalParticipant = ParticipantServicesAgent().GetParticipant(mOriginalParticipant.Member.StateWicId)
+            mOriginalParticipant = ServiceAgents.Instance.ParticipantServicesAgent().GetParticipant(mOriginalParticipant.Member.StateWicId)
 
             If mOriginalParticipant.Child IsNot Nothing AndAlso mOriginalParticipant.Child.MotherStateWicId <> "" Then
                 mParticipant = mOriginalParticipant.Copy
                 mParticipant.Member.InvokedByCGS = True
-                mParticipant = ParticipantServicesAgent().SaveRiskFactors(mParticipant)
+                mParticipant = ServiceAgents.Instance.ParticipantServicesAgent().SaveRiskFactors(mParticipant)
                 mParticipant.CertHistoryControl.IsHealthInfoEntered = isHealthInfoEntered
                 RefreshIcons()
                 LoadRiskFactors()
@@ -186,7 +186,7 @@ Partial Public Class frmCertificationGuidedScript
                 If Not frmCertStep Is Nothing Then
 
                     If frmCertStep.IsIncomeChanged AndAlso Not mOriginalParticipant Is Nothing Then
-                        mOriginalParticipant = ParticipantServicesAgent().GetParticipant(mOriginalParticipant.Member.StateWicId)
+                        mOriginalParticipant = ServiceAgents.Instance.ParticipantServicesAgent().GetParticipant(mOriginalParticipant.Member.StateWicId)
                     End If
 
                     ' In each of these two If blocks, both branches end with mParticipant copied
@@ -222,7 +222,7 @@ Partial Public Class frmCertificationGuidedScript
                     ' above chose is overridden for this step.
                     If frmCertStep.CertificationStep = CertificationStepTypeEnum.DemographicsEnrollment Then
                         If Not mOriginalParticipant Is Nothing Then
-                            mOriginalParticipant = ParticipantServicesAgent().GetParticipant(mOriginalParticipant.Member.StateWicId)
+                            mOriginalParticipant = ServiceAgents.Instance.ParticipantServicesAgent().GetParticipant(mOriginalParticipant.Member.StateWicId)
                             mParticipant = mOriginalParticipant.Copy()
 
                         End If
@@ -247,7 +247,7 @@ Partial Public Class frmCertificationGuidedScript
                 If frmCertStep.CertificationStep = CertificationStepTypeEnum.DemographicsEnrollment Then
                     InRecertification = frmCertStep.InRecertification
                     mParticipant.Member.InvokedByCGS = True
-                    mParticipant = ParticipantServicesAgent().SaveRiskFactors(mParticipant)
+                    mParticipant = ServiceAgents.Instance.ParticipantServicesAgent().SaveRiskFactors(mParticipant)
                 ElseIf frmCertStep.CertificationStep = CertificationStepTypeEnum.HealthInformationEnrollment Then
                     mParticipant.Member.InvokedByCGS = True
 
@@ -262,16 +262,16 @@ Partial Public Class frmCertificationGuidedScript
                         updateCerthis.UpdateCertHistory(mParticipant, CertStepType.HealthInfo, CertificationStepTypeEnum.HealthInformationEnrollment, True)
                     End If
 
-                    mParticipant = ParticipantServicesAgent().SaveRiskFactors(mParticipant)
+                    mParticipant = ServiceAgents.Instance.ParticipantServicesAgent().SaveRiskFactors(mParticipant)
                 ElseIf frmCertStep.CertificationStep = CertificationStepTypeEnum.ProgramServices Then
                     mParticipant.Member.InvokedByCGS = True
-                    mParticipant = ParticipantServicesAgent().SaveRiskFactors(mParticipant)
+                    mParticipant = ServiceAgents.Instance.ParticipantServicesAgent().SaveRiskFactors(mParticipant)
                 ElseIf frmCertStep.CertificationStep = CertificationStepTypeEnum.Issuance Then
                     mParticipant.Member.InvokedByCGS = True
-                    mParticipant = ParticipantServicesAgent().SaveRiskFactors(mParticipant)
+                    mParticipant = ServiceAgents.Instance.ParticipantServicesAgent().SaveRiskFactors(mParticipant)
                 ElseIf frmCertStep.CertificationStep = CertificationStepTypeEnum.HouseholdContactInformationEnrollment Then
                     mParticipant.Member.InvokedByCGS = True
-                    mParticipant = ParticipantServicesAgent().SaveRiskFactors(mParticipant)
+                    mParticipant = ServiceAgents.Instance.ParticipantServicesAgent().SaveRiskFactors(mParticipant)
 
                 End If
                 ' Reapplied because SaveRiskFactors above may have replaced mParticipant.
@@ -308,7 +308,7 @@ Partial Public Class frmCertificationGuidedScript
             ' baseline from the database before the revert.
             If Not frmCertStep Is Nothing Then
                 If frmCertStep.IsIncomeChanged AndAlso Not mOriginalParticipant Is Nothing Then
-                    mOriginalParticipant = ParticipantServicesAgent().GetParticipant(mOriginalParticipant.Member.StateWicId)
+                    mOriginalParticipant = ServiceAgents.Instance.ParticipantServicesAgent().GetParticipant(mOriginalParticipant.Member.StateWicId)
                 End If
 
                 If frmCertStep.Participant.Member.IsTerminated Then
@@ -323,7 +323,7 @@ Partial Public Class frmCertificationGuidedScript
                 End If
                 If frmCertStep.CertificationStep = CertificationStepTypeEnum.DemographicsEnrollment Then
                     If Not mOriginalParticipant Is Nothing Then
-                        mOriginalParticipant = ParticipantServicesAgent().GetParticipant(mOriginalParticipant.Member.StateWicId)
+                        mOriginalParticipant = ServiceAgents.Instance.ParticipantServicesAgent().GetParticipant(mOriginalParticipant.Member.StateWicId)
                         mParticipant = mOriginalParticipant.Copy()
                         mParticipant.CertHistoryControl.IsHealthInfoEntered = isHealthInfoEntered
                     End If

@@ -99,7 +99,7 @@ Partial Public Class frmCertificationGuidedScript
                 ' see the ones the contacts produced. This happens only when at least one contact
                 ' exists.
                 If (mParticipant.VenaContacts.Count > 0) Then
-                    mParticipant.CertificationRiskFactors = ParticipantServicesAgent().GetCertificationRiskFactors(mParticipant.Certification.CertificationId)
+                    mParticipant.CertificationRiskFactors = ServiceAgents.Instance.ParticipantServicesAgent().GetCertificationRiskFactors(mParticipant.Certification.CertificationId)
                 End If
 
             Else
@@ -434,7 +434,7 @@ Partial Public Class frmCertificationGuidedScript
             End If
         End If
         If (Not (mParticipant.PostPartumInfants Is Nothing) AndAlso mParticipant.PostPartumInfants.Count > 0) Then
-            Dim ppi As PostPartumInfant
+            Dim ppi As WIC.Participant.PostPartumInfant
             For Each ppi In mParticipant.PostPartumInfants
                 If Not (ppi.IsCurrentlyBreastfed And ppi.BreastfeedingVerifiedDate = Date.Today) Then
                     sb.Append(ppi.StateWicId)

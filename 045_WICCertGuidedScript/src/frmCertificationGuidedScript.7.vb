@@ -428,7 +428,7 @@ Partial Public Class frmCertificationGuidedScript
                                     repParams(20).Value = profile.Name
 
                                     waitingListEntry.StateWicId = Me.Participant.Member.StateWicId
-                                    SendReportToPrinter(New WaitingListNoticeDocumentReportDefinition(waitingListEntry, repParams, spanishInd), PrinterType.DocumentPrinter, 1, PaperOrientation.Portrait, DuplexSetting.Duplex)
+                                    ReportManager.SendReportToPrinter(New WaitingListNoticeDocumentReportDefinition(waitingListEntry, repParams, spanishInd), PrinterType.DocumentPrinter, 1, PaperOrientation.Portrait, DuplexSetting.Duplex)
 
                                     reportParam = Nothing
                                     passedAgencies = Nothing
@@ -722,8 +722,8 @@ Partial Public Class frmCertificationGuidedScript
 
             If Me.Participant.Certifications.Contains(certFilters) Then
 
-                Dim searchCerts As New Certifications
-                searchCerts = CType(Me.Participant.Certifications.Search(certFilters), Certifications)
+                Dim searchCerts As New WIC.Participant.Certifications
+                searchCerts = CType(Me.Participant.Certifications.Search(certFilters), WIC.Participant.Certifications)
                 certFilters = Nothing
 
                 If searchCerts.Count > 0 Then

@@ -232,10 +232,5 @@ Partial Public Class frmCertificationGuidedScript
 
 #End Region
 
-    ''' <summary>
-    ''' Auto-implemented, so it has its own hidden backing field. Setting this property does not
-    ''' change mParticipant, and assigning mParticipant does not change this property.
-    ''' </summary>
-    Public Property Participant As WIC.Participant.Participant
 
 End Class

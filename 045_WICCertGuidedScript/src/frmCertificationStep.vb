@@ -194,7 +194,7 @@ Public Class frmCertificationStep
                             CertHistoryMgr.UpdateCertHistory(mParticipant, CertStepType.FoodPrescription, CertificationStepTypeEnum.FoodPrescription, True)
                         End If
                 End Select
-                Me.DialogResult = Windows.Forms.DialogResult.OK
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
             Catch ex As Exception
                 HandleException(ex, Me.Text)
@@ -493,7 +493,7 @@ Public Class frmCertificationStep
                                 ' IsWicStatusChanged and ExitDemographics both True.
                                 mIsFormClosedUsingXbutton = False
                                 btnCancel_Click(sender, e) 'DR#7614 - call CGS cancel routine to remove CH record
-                                Me.DialogResult = Windows.Forms.DialogResult.OK
+                                Me.DialogResult = System.Windows.Forms.DialogResult.OK
                                 Return
                             End If
                         End If
@@ -548,7 +548,7 @@ Public Class frmCertificationStep
 
             End Select
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
@@ -586,6 +586,14 @@ Public Class frmCertificationStep
 
 
     ''' <summary>
+    ''' Close on the Close-only steps: closing the form lets FormClosed take the step's edits and
+    ''' record cert history.
+    ''' </summary>
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Close()
+    End Sub
+
+    ''' <summary>
     ''' Reloads the participant from the service, which discards in-memory edits. For Demographics,
     ''' a terminated member is taken from the control's participant, and the income flag is passed
     ''' back through IsIncomeChanged. The category-change path in btnOK_Click also calls this
@@ -602,11 +610,11 @@ Public Class frmCertificationStep
                 IsIncomeChanged = CType(mCertificationStepControl, Windows.Participant.ctlDemographics).IsIncomeChanged
             End If
             'End DR8749
-            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Catch ex As Exception
             ' set the dialog result to None so the user can try to enter the certification again. The form will close
             ' only after the user corrects the problem and the save was successful.
-            Me.DialogResult = Windows.Forms.DialogResult.None
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
             HandleException(ex, Me.Text)
         End Try
     End Sub
@@ -952,7 +960,7 @@ Public Class frmCertificationStep
         Dim MomwithPLP As Boolean
         Dim PPOnFoodInst As FoodInstruments.FoodPrescription
         Dim Mother As Participant.Participant
-        Dim PPinfant As PostPartumInfant
+        Dim PPinfant As WIC.Participant.PostPartumInfant
 
         If mParticipant.Member.WicStatusCode <> Common.Enums.WicStatusCode.Infant Then Exit Sub
         'Change the prescription only if one of the following scenarios happens.

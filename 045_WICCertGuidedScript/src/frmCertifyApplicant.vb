@@ -528,9 +528,9 @@ Public Class frmCertifyApplicant
 					' Without a screen date, the adjunctive contact is fetched by State WIC ID
 					' alone. Otherwise, it is narrowed to that screening.
 					If mParticipant.IncomeContacts(0).ScreenDate = Nothing Then
-						dsAdjEligContact = ParticipantServicesAgent.GetAdjEligContactByStateWicID(mParticipant.Member.StateWicId)
+						dsAdjEligContact = ServiceAgents.Instance.ParticipantServicesAgent.GetAdjEligContactByStateWicID(mParticipant.Member.StateWicId)
 					Else
-						dsAdjEligContact = ParticipantServicesAgent.GetAdjEligContactByStateWicIDandScreenDate(mParticipant.Member.StateWicId, mParticipant.IncomeContacts(0).ScreenDate)
+						dsAdjEligContact = ServiceAgents.Instance.ParticipantServicesAgent.GetAdjEligContactByStateWicIDandScreenDate(mParticipant.Member.StateWicId, mParticipant.IncomeContacts(0).ScreenDate)
 					End If
 
 					Dim objMemberAdjEligibilityContact As AdjunctiveEligibilityContact
@@ -548,7 +548,7 @@ Public Class frmCertifyApplicant
 				Dim sbAdjunctiveEligibilityAndProofStr As StringBuilder = New StringBuilder
 				Dim objMemberAdjEligibility As AdjunctiveEligibility
 
-				objMemberAdjEligibility = New AdjunctiveEligibility(ParticipantServicesAgent.GetAdjunctiveEligibility)
+				objMemberAdjEligibility = New AdjunctiveEligibility(ServiceAgents.Instance.ParticipantServicesAgent.GetAdjunctiveEligibility)
 
 				For Each objResult As dsAdjEligibilityContact.INCOMECONTACTADJUNCTIVEITEMRow In mParticipant.IncomeContacts(0).MemberAdjEligibilityContact.DataSet.INCOMECONTACTADJUNCTIVEITEM
 
@@ -693,7 +693,7 @@ Public Class frmCertifyApplicant
 						oFilters.Add(New Filter("StateProgramId", OperatorType.Equal, mParticipant.OtherProgramContacts(intCount).ProgramId))
 						oLocalReference.GetData(LocalReferenceData.TableEnum.StateProgramsLocal, Mapping.StateProgramMapping.GetMappings, oStatePrograms, oFilters, False)
 
-						sbReceivedServices.Append(oStatePrograms(0).ProgramName)
+						sbReceivedServices.Append(oStatePrograms.Item(0).ProgramName)
 
 					End If
 
@@ -877,7 +877,7 @@ Public Class frmCertifyApplicant
 
 		If Participant.Member.CertificationId > 0 Then
 			' Get the old certification record
-			Dim oOldCertification As Certification = ParticipantServicesAgent.GetCertification(Participant.Member.CertificationId)
+			Dim oOldCertification As Certification = ServiceAgents.Instance.ParticipantServicesAgent.GetCertification(Participant.Member.CertificationId)
 
 			If Not oOldCertification Is Nothing Then
 
@@ -895,7 +895,7 @@ Public Class frmCertifyApplicant
 						oOldCertification.EndDate = Date.Today
 					End If
 
-					ParticipantServicesAgent.SaveCertification(oOldCertification)
+					ServiceAgents.Instance.ParticipantServicesAgent.SaveCertification(oOldCertification)
 					oOldCertification = Nothing
 				End If
 			End If
@@ -926,18 +926,18 @@ Public Class frmCertifyApplicant
 
 		' SaveParticipant returns the stored participant, which replaces the in-memory one.
 		' The risk factor lookup below uses the certification ID from the saved object.
-		Participant = ParticipantServicesAgent.SaveParticipant(Participant)
+		Participant = ServiceAgents.Instance.ParticipantServicesAgent.SaveParticipant(Participant)
 
-		Participant.CertificationRiskFactors = ParticipantServicesAgent.GetCertificationRiskFactors(Participant.Certification.CertificationId)
+		Participant.CertificationRiskFactors = ServiceAgents.Instance.ParticipantServicesAgent.GetCertificationRiskFactors(Participant.Certification.CertificationId)
 
 		' The first high-risk factor marks both the certification and the member as high risk,
 		' saving each once. Later factors are not examined.
 		For Each oRiskFactor As RiskFactor In Participant.CertificationRiskFactors
 			If oRiskFactor.IsHighRisk Then
 				Participant.Certification.IsHighRisk = True
-				Participant.Certification = ParticipantServicesAgent.SaveCertification(Participant.Certification)
+				Participant.Certification = ServiceAgents.Instance.ParticipantServicesAgent.SaveCertification(Participant.Certification)
 				Participant.Member.IsHighRisk = True
-				Participant.Member = ParticipantServicesAgent.SaveMember(Participant.Member)
+				Participant.Member = ServiceAgents.Instance.ParticipantServicesAgent.SaveMember(Participant.Member)
 				Exit For
 			End If
 		Next
@@ -945,7 +945,7 @@ Public Class frmCertifyApplicant
 		'   Update InitialContactID
 		oInitialContacts = New InitialContacts()
 		oInitialContact = New InitialContact()
-		oInitialContacts = ParticipantServicesAgent.GetInitialContacts(Participant.Member.StateWicId)
+		oInitialContacts = ServiceAgents.Instance.ParticipantServicesAgent.GetInitialContacts(Participant.Member.StateWicId)
 
 		If Not oInitialContacts Is Nothing Then
 			If (oInitialContacts.Count > 0) Then
@@ -958,7 +958,7 @@ Public Class frmCertifyApplicant
 				oInitialContact.CertificationID = Participant.Certification.CertificationId
 
 				' Update the Initialcontact table
-				oInitialContact = ParticipantServicesAgent.SaveInitialContact(oInitialContact)
+				oInitialContact = ServiceAgents.Instance.ParticipantServicesAgent.SaveInitialContact(oInitialContact)
 			End If
 		End If
 
@@ -987,13 +987,13 @@ Public Class frmCertifyApplicant
 						AndAlso Date.Today >= dtDateToCheck.AddDays(-30) _
 						AndAlso Date.Today < dtDateToCheck Then
 
-						ParticipantServicesAgent.CreateMidCertificationRecord(Participant.Certification.CertificationId, _
+						ServiceAgents.Instance.ParticipantServicesAgent.CreateMidCertificationRecord(Participant.Certification.CertificationId, _
 							SixMonths, ApplicationManager.CurrentStaffMember.Identity.Name, Date.Now.ToString, Common.Utilities.GetMachineId, True)
 
 					ElseIf DateAndTime.DateDiff(DateInterval.Month, Participant.Certification.EffectiveDate, _
 						Participant.Certification.EndDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) > iNumOfMonths Then
 
-						ParticipantServicesAgent.CreateMidCertificationRecord(Participant.Certification.CertificationId, _
+						ServiceAgents.Instance.ParticipantServicesAgent.CreateMidCertificationRecord(Participant.Certification.CertificationId, _
 							BusinessRules.GetInfantMCADueInMonths, ApplicationManager.CurrentStaffMember.Identity.Name, Date.Now.ToString, Common.Utilities.GetMachineId, False)
 					End If
 
@@ -1002,7 +1002,7 @@ Public Class frmCertifyApplicant
 					If DateAndTime.DateDiff(DateInterval.Month, Participant.Certification.EffectiveDate, _
 						Participant.Certification.EndDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) > iNumOfMonths Then
 
-						ParticipantServicesAgent.CreateMidCertificationRecord(Participant.Certification.CertificationId, _
+						ServiceAgents.Instance.ParticipantServicesAgent.CreateMidCertificationRecord(Participant.Certification.CertificationId, _
 							iNumOfMonths, ApplicationManager.CurrentStaffMember.Identity.Name, Date.Now.ToString, Common.Utilities.GetMachineId, False)
 					End If
 
@@ -1205,7 +1205,7 @@ Public Class frmCertifyApplicant
 				' open with OK enabled again by the Finally block.
 				While Not isLockDetermined
 
-					dsLocks = ParticipantServicesAgent.CheckForHouseholdLock(Participant.Member.HouseholdId, Participant.Member.StateWicId, ApplicationManager.CurrentStaffMember.Identity.Name, System.Environment.MachineName)
+					dsLocks = ServiceAgents.Instance.ParticipantServicesAgent.CheckForHouseholdLock(Participant.Member.HouseholdId, Participant.Member.StateWicId, ApplicationManager.CurrentStaffMember.Identity.Name, System.Environment.MachineName)
 
 					If dsLocks.Tables(0).Rows.Count = 0 Then
 
@@ -1262,7 +1262,7 @@ Public Class frmCertifyApplicant
 						Case HouseholdLockEnum.BenefitsIssued
 
 							' Benefits have already been issued to this member
-							mParticipant.Member = ParticipantServicesAgent.GetMember(mParticipant.Member.StateWicId)
+							mParticipant.Member = ServiceAgents.Instance.ParticipantServicesAgent.GetMember(mParticipant.Member.StateWicId)
 
 							isLockDetermined = True
 
@@ -1283,12 +1283,12 @@ Public Class frmCertifyApplicant
 				If oIssueChecks.LoadOK Then
 
 					If oIssueChecks.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-						mParticipant.Member = ParticipantServicesAgent.GetMember(mParticipant.Member.StateWicId)
+						mParticipant.Member = ServiceAgents.Instance.ParticipantServicesAgent.GetMember(mParticipant.Member.StateWicId)
 					End If
 
 				Else
 					' Do not leave household locked
-					ParticipantServicesAgent.UnlockHousehold(mParticipant.Member.HouseholdId)
+					ServiceAgents.Instance.ParticipantServicesAgent.UnlockHousehold(mParticipant.Member.HouseholdId, False)
 
 				End If
 			End If

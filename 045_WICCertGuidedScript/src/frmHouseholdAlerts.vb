@@ -70,7 +70,7 @@ Public Class frmHouseholdAlerts
         Dim fullText As String = String.Empty
         Try
 
-            alertsList = ParticipantServicesAgent.GetHouseholdAlerts(HouseholdId, mViewProtected)
+            alertsList = ServiceAgents.Instance.ParticipantServicesAgent.GetHouseholdAlerts(HouseholdId, mViewProtected)
 
             If (alertsList.Count > 0) Then
 
@@ -450,7 +450,7 @@ Public Class frmHouseholdAlerts
                     alertId = mAlertListItems.Item(dgAlerts.CurrentCell.RowIndex).AlertId
                     ' The alert is deleted on the server first, then the grid is reloaded from
                     ' it.
-                    ParticipantServicesAgent.DeleteAlert(alertId)
+                    ServiceAgents.Instance.ParticipantServicesAgent.DeleteAlert(alertId)
                     DisplayAlerts()
                 End If
 

@@ -32,10 +32,6 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
 
 #Region " Constants "
 
-    ''' <summary>
-    ''' This must equal the number of parameters filled for the waiting list notice.
-    ''' </summary>
-    Private Const ReportParameterCount As Integer = 21
 
 #End Region
 
@@ -203,7 +199,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Dim manager As ParticipantManager
         Dim riskFactorInstance As RiskFactor
         Dim riskFactorRefernceInstance As RiskFactorReference
-        Dim frmCaptureSignatureInstance As frmCaptureSignature
+        Dim frmCaptureSignatureInstance As WIC.Windows.FoodInstruments.frmCaptureSignature
         Dim captureStaffSignature As frmCaptureStaffESignature
 
         ' This must be set before WarnOfIneligibility runs so that the zero-risk-factor check
@@ -453,7 +449,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                     ' Participant and staff signatures are captured only after the certify
                     ' dialog returned OK. Staff capture also depends on the business rule.
                     If mApplicantCertified Then
-                        frmCaptureSignatureInstance = New frmCaptureSignature()
+                        frmCaptureSignatureInstance = New WIC.Windows.FoodInstruments.frmCaptureSignature()
                         frmCaptureSignatureInstance.ParticipantName = Common.Utilities.BuildParticipantNameWithPeriod( _
                                                                  mParticipant.Member.FirstName, mParticipant.Member.MiddleInitial, _
                                                                mParticipant.Member.LastName)
@@ -585,10 +581,10 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         ' message.
         If taskTwoCompleted = True Then
             taskOneCompleted = False
-            MsgBox("Blood Work is required to complete Mid-certification Assessment.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, MessageBoxCaption)
+            MsgBox("Blood Work is required to complete Mid-certification Assessment.", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, MessageBoxCaption)
         Else
             If taskOneCompleted = False Then
-                MsgBox("At least one Mid-certification Assessment task must be completed before the Mid-certification Assessment can be completed.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, MessageBoxCaption)
+                MsgBox("At least one Mid-certification Assessment task must be completed before the Mid-certification Assessment can be completed.", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, MessageBoxCaption)
             End If
         End If
 

@@ -149,7 +149,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         'NOT ON HGB AND HCT
         If Me.Participant.Member.CertificationId <> 0 Then
             'Retreive all Risk factors associated with the current certification
-            Dim CertificationRiskFactors As RiskFactors = ParticipantServicesAgent.GetCertificationRiskFactors(Me.Participant.Member.CertificationId)
+            Dim CertificationRiskFactors As RiskFactors = ServiceAgents.Instance.ParticipantServicesAgent.GetCertificationRiskFactors(Me.Participant.Member.CertificationId)
             If CertificationRiskFactors.Count > 0 Then
                 'Check if an anemia risk factor is found
                 Dim Filters As New Filters
@@ -454,7 +454,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
 
             'Update StartDate of the Mid-Certification Assessment
             If Not Me.Participant.MidCertificationAssessment Is Nothing AndAlso Me.mParticipant.MidCertificationAssessment.MidCertificationId <> 0 AndAlso Me.mParticipant.MidCertificationAssessment.StartDate = Nothing Then
-                ParticipantServicesAgent.UpdateMidCertificationAssessment(Me.Participant.MidCertificationAssessment.MidCertificationId, MidCertificationUpdateMode.StartDate, ApplicationManager.CurrentStaffMember.Identity.Name, DateTime.Now.ToString())
+                ServiceAgents.Instance.ParticipantServicesAgent.UpdateMidCertificationAssessment(Me.Participant.MidCertificationAssessment.MidCertificationId, MidCertificationUpdateMode.StartDate, ApplicationManager.CurrentStaffMember.Identity.Name, DateTime.Now.ToString())
                 ' Mirrors the stored start date locally, so this branch is not entered again while
                 ' this participant object is in use.
                 mParticipant.MidCertificationAssessment.StartDate = Now
@@ -463,7 +463,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                 Dim CertHistoryControl As New CertHistoryControl
                 ' Cert history is fetched only in the same first-open branch. Otherwise the
                 ' existing CertHistoryControl is kept.
-                CertHistoryControl = ParticipantServicesAgent.GetCertHistoryControl(Me.Participant.MidCertificationAssessment.MidCertificationId, CGSMode.MidCertificationAssessment)
+                CertHistoryControl = ServiceAgents.Instance.ParticipantServicesAgent.GetCertHistoryControl(Me.Participant.MidCertificationAssessment.MidCertificationId, CGSMode.MidCertificationAssessment)
 
                 'set the fields of the certhistory collection on the MCA screen
                 mParticipant.CertHistoryControl = CertHistoryControl

@@ -117,6 +117,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
     ''' the grid columns come up empty.
     ''' </summary>
     Private Const RiskFactorIdColumn As String = "RiskFactorCode"
+    Private Const IsHighRiskColumn As String = "IsHighRiskChar"
     Private Const RiskFactorIdHeaderText As String = "Risk Factor"
     ''' <summary>
     ''' Grid column widths are in pixels. The two risk factor columns together take 80 + 330 =

@@ -8,7 +8,7 @@ Public Class UPCs
     ''' The setter replaces the item in place by removing and then inserting at the same index.
     ''' An out-of-range index throws before anything is inserted.
     ''' </summary>
-    Public Shadows Property Item(ByVal index As Integer) As UPC
+    Default Public Shadows Property Item(ByVal index As Integer) As UPC
         Get
             Return CType(MyBase.Item(index), UPC)
         End Get

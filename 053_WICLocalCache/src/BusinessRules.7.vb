@@ -319,6 +319,7 @@ Partial Public Class BusinessRules
     Public Enum VendorIDAssignmentMethodEnum As Integer
         UseStampNumber = 1
         UseSequenceNumber = 2
+        KeepStampNumber = UseStampNumber
     End Enum
 
 #End Region

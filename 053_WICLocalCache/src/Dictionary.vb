@@ -597,6 +597,94 @@ Public Class Dictionary
         WicWindowsIDSysDictTribe = dcTribe
         Y_N_U = dcRegisterToVote
         ParticipationMonth = dcMONTH
+        BFContactTypes = dcPeerCounselorContactType
+        BreastpumpDisposition = dcInventoryItemStatus
+        InventoryDisposition = dcInventoryItemStatus
+        CommonUOM = dcProductUnitOfMeasure
+        ProductUOM = dcProductUnitOfMeasure
+        ProductUnitOfMeasure = dcProductUnitOfMeasure
+        NutritionServicesOrderItemStatus = dcInventoryOrderItemStatus
+        NutritionServicesPackaging = dcInventoryProductPackaging
+        Packaging = dcInventoryProductPackaging
+        ProductClass = dcProductClass
+        ProductSubClass = dcProductSubClass
+        ProductSubClassType = dcSubClassType
+        ProductSubClassUse = dcSubClassUse
+        ProductClassType = dcSubClassUse
+        ProductStatus = dcProductStatus
+        ReasonCategory = dcInventoryCancelReason
+        ReasonReturned = dcInventoryReturnReason
+        StateCode = dcState
+        WicEquivalentUOM = dcUnitOfMeasure
+        ActivityTypes = dcEventType
+        AuthorizationStepEvents = dcEventType
+        DocumentType = dcEventType
+        EventActivityType = dcEventType
+        EventTypeDescriptions = dcEventType
+        OccurenceType = dcEventType
+        OccurenceTypeCode = dcEventType
+        Vendor = dcEventType
+        VendorEventLogTypes = dcEventType
+        VendorEventType = dcEventType
+        VendorEventTypes = dcEventType
+        VisitType = dcEventType
+        SCREEN_TITLES = dcEventType
+        FormLetterTypes = dcEventType
+        AddressType = dcAddressType
+        pblkAddressTypes_Select = dcAddressType
+        AppealTypes = dcAppealType
+        CategoryVendorReasonReturned = dcDenyLetReturnReason
+        CompBuyFoodDisposition = dcVendorComplianceBuyFoodDisposition
+        ComplianceBuyOutsideInvestigator = dcVendorComplianceBuyDoneBy
+        DenialReason = dcDenialReason
+        DisqualificationReasonsDictionaryCategory = dcDisqualificationReason
+        DocumentImageImageType = dcVendorDocumentType
+        VendorDocumentImageTypes = dcVendorDocumentType
+        EventSubType = dcEventSubType
+        FINALDISPOSITION = dcFinalDisposition
+        FeatureType = dcFeatureGroup
+        LabelType = dcLaserLabelType
+        MonitoringReasonsForVisit = dcMonitorVisitReason
+        MonthList = dcMONTH
+        ProbationReason = dcProbation
+        ReasonForReturnedApplication = dcAppUndeliveredReason
+        ReplaceStampReason = dcStampReturnReason
+        RetnComplianceBuyCheckStatus = dcVendorReturnedComplianceBuyFIStatus
+        Salutation = dcSalutation
+        pblkSalutations_Select = dcSalutation
+        SanctionType = dcSanctionType
+        SearchCriterion = dcVendorViolationReportCriterion
+        SecurityQuestion = dcSecurityQuestions
+        SessionType = dcSpecialTrainingType
+        TelephoneCallType = dcContactType
+        VendorCorrectiveActionTypes = dcVendorComplianceViolationCorrectiveAction
+        VendorSnapActions = dcSnapAction
+        VendorStatus = dcVendorListStatus
+        VendorTerminationReasonCodes = dcVendorTermReason
+        clmRsn = dcVendorClaimReason
+        pblkCareGiverTitles_Select = dcContactTitle
+        IssuanceState = dcStateResidenceEligibility
+        MemberGender = dcGender
+        IdentificationInfant = dcChildIdProof
+        IdentificationAdult = dcWomanIdProof
+        IncomeVerification = dcIncomeProof
+        FoodStampID = dcFoodStamps
+        TANF = dcTANF
+        MEDICAID = dcMedicaid
+        FDPIR = dcFDPIR
+        OTHER = dcOther
+        CaseIneligibilityReason = dcInEligibilityReason
+        ApplicantLanguagePreference = dcLanguage
+    End Enum
+
+    ''' <summary>Event type codes (dcEventType) of vendor visits.</summary>
+    Public Enum VisitTypeEnum
+        MonitorVisit = 11
+    End Enum
+
+    ''' <summary>Event type codes (dcEventType) of form letters.</summary>
+    Public Enum FormLetterTypesEnum
+        RegularFormLetter = 12
     End Enum
 
     Private Shared m_ReferenceDictionary As DataView

@@ -326,6 +326,23 @@ Public Class LocalReferenceData
         pk_Table_RequiredField = RequiredFields
         tblCounty = County
         tblLocalMunicipality = LocalMunicipality
+        BFContactTopics = BFContactTopic
+        LocationList = Location
+        ClinicSites = ServiceSite
+        LocalMunicipalities = LocalMunicipality
+        Municipality = LocalMunicipality
+        FoodInstrument = FoodDistributionItem
+        ViolationTypes = ViolationType
+        ComplianceBuyViolationTypes = ViolationType
+        MonitorAreas = MonitorArea
+        AgenciesLocal = Agency
+        ServiceSitesLocal = ServiceSite
+        WICStatusLocal = WicStatus
+        ClinicProgramsLocal = ClinicProgram
+        AgencyProgramsLocal = AgencyProgram
+        StateProgramsLocal = StateProgram
+        RiskFactorReferencesLocal = RiskfactorReference
+        LocationsLocal = Location
     End Enum
 
     Private mDataPath As String

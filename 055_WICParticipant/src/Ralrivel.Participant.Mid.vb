@@ -56,6 +56,33 @@ Public Enum CertificationStepTypeEnum
     NutritionEducation = csNutritionEducation
     NutritionEducationStart = csNutritionEducation
     PeerCounselorReferralsFound = csNutritionEducation
+    Demographics = csDemographics
+    DemographicsEnrollment = csDemographics
+    HealthInformation = csHealthInformation
+    HealthInfo = csHealthInformation
+    HealthInformationEnrollment = csHealthInformation
+    Health = csHealthInformation
+    HWB = csHeightWeightBlood
+    HeightsWeightsAndBloodwork = csHeightWeightBlood
+    NutritionAssessment = csVENA
+    NutritionAssessmentContacts = csVENA
+    VENA = csVENA
+    Immunizations = csImmunization
+    Immunization = csImmunization
+    ReferralsOtherPrograms = csReferralsAndOtherPrograms
+    Referrals = csReferralsAndOtherPrograms
+    Referral = csReferralsAndOtherPrograms
+    ProgramServices = csReferralsAndOtherPrograms
+    HighRisk = csRiskFactorsOrHighRisk
+    RiskFactors = csRiskFactorsOrHighRisk
+    FoodPrescription = csFoodPrescription
+    NutritionEducationContact = csNutritionEducation
+    CPAFollowup = csCPADeterminedFollowup
+    SOAPNotes = csCreateSoapNotes
+    SoapNote = csCreateSoapNotes
+    Issuance = csIssueChecks
+    EBTHouseholdDemographics = csEBTHouseholdDemo
+    HouseholdContactInformationEnrollment = csIncomeContact
 End Enum
 
 #End Region
@@ -70,6 +97,9 @@ Public Enum HouseholdLockEnum As Integer
     NotLocked = 1
     Locked = 2
     IssuedToday = 3
+    NoOneHasLock = NotLocked
+    CurrentUserHasLock = Locked
+    BenefitsIssued = IssuedToday
 End Enum
 
 #End Region

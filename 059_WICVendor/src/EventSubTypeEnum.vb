@@ -6,4 +6,8 @@ Public Enum EventSubTypeEnum As Integer
     CustomLetter = 1
     CustomEmail = 2
     CustomFax = 3
+    Print = CustomLetter
+    PrintReceipt = CustomLetter
+    EmailReceipt = CustomEmail
+    FaxReceipt = CustomFax
 End Enum

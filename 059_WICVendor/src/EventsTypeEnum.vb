@@ -49,4 +49,6 @@ Public Enum EventsTypeEnum As Integer
     Jeopardy = -6
     FollowUp_Letter = -7
     Affiliate_Change = -8
+    ScanDocument = Document
+    VendorAuditOccurence = InventoryAudit
 End Enum

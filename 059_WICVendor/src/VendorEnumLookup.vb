@@ -27,6 +27,11 @@ Public Enum WholesalerTypeEnum
     PharmacyWholesaler = 2
     FormulaWholesaler = 3
     MilkWholesaler = 4
+    None = All
+    Grocery = GroceryWholesaler
+    Pharmacy = PharmacyWholesaler
+    Formula = FormulaWholesaler
+    Milk = MilkWholesaler
 End Enum
 Public Enum ViolationCategoryEnumType
     ViolationType = 0
@@ -103,6 +108,8 @@ Public Enum FollowupActivitiesTypeEnum
     IMPLT_JeopardyDeterminationbyVendor = -13
     IMPLT_ContractTerminationbyVendor = -14
     IMPLT_NonVisitActivity = -15
+    GeneralFollowup = LetterSent
+    Blank = LetterSent
 End Enum
 ''' <summary>
 ''' With no explicit values, members take 0 to 3 in declaration order, so reordering changes their
@@ -113,6 +120,8 @@ Public Enum VendorInfoChangedEnum
     VICStampNumber
     VICDemographics
     VICEvents
+    Documentation = VICEvents
+    VendorOccDoc = VICEvents
 End Enum
 ''' <summary>
 ''' osNone is 0, the default for an unassigned value.
@@ -124,12 +133,22 @@ Public Enum OwnershipStructureTypeEnum
     osPartnership = 3
     osCommissary = 4
     osOther = 5
+    Corporation = osCorporation
+    SoleOwnership = osSoleOwnership
+    Sole = osSoleOwnership
+    Partnership = osPartnership
+    Commissary = osCommissary
+    Other = osOther
 End Enum
 Public Enum TrainingTypeEnum
     ttAnnualTraining = 1
     ttNewVendorTraining = 2
     ttInteractiveTraining = 3
     ttSpecialTraining = 4
+    Training = ttAnnualTraining
+    GroupTraining = ttNewVendorTraining
+    TrainingEngagement = ttInteractiveTraining
+    TrainingSession = ttSpecialTraining
 End Enum
 ''' <summary>
 ''' Numbering is implicit from 0, so Above50Percent is 7. Adding a member anywhere but the end
@@ -198,4 +217,66 @@ Public Enum VendorLetterTypeEnum
     vltCustomMailMergeTemplate = 128
 
     vltMailingLabels = 130
+    LetterSentOutsideSystem = vltLetterSentOutsideSystem
+    VendorApplication = vltVendorApplication
+    DistrictApplication = vltDistrictApplication
+    PharmacyApplication = vltPharmacyApplication
+    PharmacyChainApplication = vltPharmacyChainApplication
+    WaitingLetter = vltWaitingLetter
+    ApplicationInterim = vltInterimApplication
+    VendorAppApproval = vltApplicationApproval
+    ApplicationDenial = vltApplicationDenial
+    VendorDenial = vltApplicationDenial
+    SecondDenial = vltApplicationDenial
+    VendorLetterFirstDenialLetterReturned = vltApplicationDenial
+    ContrctExpire = vltContrctExpire
+    TermLetterExpired = vltContrctExpire
+    stateApproveDenial = vltStateApprove
+    ApprovalOfStateLevelApplicationForFoodStamps = vltStateApprove
+    StateDeny = vltStateDeny
+    DenialOfStateApplicationForStampRedemptionIndividual = vltStateDeny
+    StateApproval = vltStateApproval
+    ReauthorizationOfStateLevelApplicationForFoodStamps = vltStateApproval
+    TermsDisqualificationsResulting = vltStateDenial
+    ComplianceBuy = vltComplianceBuy
+    ComplianceBuyMeeting = vltComplianceBuyMeeting
+    ContractTermination_StoreClose = vltContrctTerminateStoreClose
+    TermLetterClosed = vltContrctTerminateStoreClose
+    ContractTermination_OwnerChange = vltContrctTerminateOwnerChange
+    ContractTermination_Withdrawal = vltContrctTerminateWithdrawal
+    FoodStampNotification = vltFoodStampNotification
+    NotifyingTheVendorAdministraorOfTheImpending = vltFoodStampNotification
+    ScheduledSystemHold = vltLetterNotExists
+    ReturningChecks = vltLetterNotExists
+    DisqualificationNotification = vltDisqualificationNotification
+    VendorDisqualificationForm = vltDisqualificationNotification
+    FinalTermDisqualification = vltDisqualificationNotification
+    ImpendingTermDisqualificationProposedAdverseAction = vltPendingDisqualification
+    TermLetterFraud = vltTerminateContract
+    Other = vltTerminateContract
+    MinorViolatorMayBeEligibleToApple = vltTerminateContract
+    Monitoring_Onsite = vltOnsite
+    Compliance = vltOnsite
+    Monitoring_OnsiteWarning = vltOnsiteWarning
+    NonCompliance = vltOnsiteWarning
+    Monitoring_CplSurvey = vltCPLSurvey
+    Monitoring_VendorNewStamp = vltVendorNewStamp
+    StampIssuance = vltVendorNewStamp
+    Monitoring_VendorReplaceStamp = vltVendorReplaceStamp
+    ReplaceStamp = vltVendorReplaceStamp
+    Monitoring_StampReplacementFee = vltStampReplacementFee
+    Training_Annual = vltAnnualTraining
+    TrainingInvitation = vltAnnualTraining
+    Training_Special = vltSpecialTraining
+    Training_ORIENTATION = vltOrientationTraining
+    Training_NewVendor = vltNewVendorTraining
+    GroupTrainingInvitationtoVendor = vltNewVendorTraining
+    Training_NewVendorMakeup = vltNewVendorMakeupTraining
+    Training_VendorInteractive = vltInteractiveTraining
+    TrainingEngagementInvitation = vltInteractiveTraining
+    Training_VendorPriceSurvey = vltVendorPriceSurvey
+    PrintLabelsOnly = vltPrintLabelsOnly
+    OtherLetterMayOrMayNotRequireRowSelection = vltMailingLabels
+    CustomLetter = vltCustomMailMergeTemplate
+    CustomMailMerge = vltCustomMailMergeTemplate
 End Enum

@@ -199,7 +199,7 @@ Public Class frmEstimatedEligibleCaseload
 
         mEligibleEstimates = New EligibleEstimates
         estimateTranslator.fromXML( _
-            ServiceInstance.CaseLoadServices.GetEligibleEstimates(clinicID), _
+            ServiceAgents.ServiceInstance.CaseLoadServices.GetEligibleEstimates(clinicID), _
             mEligibleEstimates)
 
         agencyFilters.Add(New Filter("AgencyId", _
@@ -313,7 +313,7 @@ Public Class frmEstimatedEligibleCaseload
 
         If cboClinic.SelectedIndex = -1 Then
             mBrokenRules.Add( _
-                Rule.LevelTypeEnum.Record, _
+                DRALENIA.BPDS.Rule.LevelTypeEnum.Record, _
                 mResourceManager.GetString(10122D).Replace("{Control Label}", CStr(cboClinic.Tag)), _
                 "", _
                 CStr(cboClinic.Tag))
@@ -350,7 +350,7 @@ Public Class frmEstimatedEligibleCaseload
 
             mProcessControl = New ProcessControl
             TR.fromXML( _
-                ServiceInstance.SystemServices.GetProcessControlInfo, _
+                ServiceAgents.ServiceInstance.SystemServices.GetProcessControlInfo, _
                 mProcessControl)
 
             ' Disable all actions if the user doesn't have admin rights
@@ -464,7 +464,7 @@ Public Class frmEstimatedEligibleCaseload
                 TR.toXML(mMonthEligibleEstimates, xmlEligibleEstimates)
                 TR = New Translator
                 TR.fromXML( _
-                    ServiceInstance.CaseLoadServices.SaveEligibleEstimates(xmlEligibleEstimates), _
+                    ServiceAgents.ServiceInstance.CaseLoadServices.SaveEligibleEstimates(xmlEligibleEstimates), _
                     mMonthEligibleEstimates)
             End If
             ' Setting DialogResult closes the modal dialog. This is reached only when the save did

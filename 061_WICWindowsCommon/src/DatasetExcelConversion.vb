@@ -111,6 +111,9 @@ Public Class DatasetExcelConversion
         Right = -4152
         Center = -4108
         Justify = -4130
+        xlLeft = Left
+        xlRight = Right
+        xlCenter = Center
     End Enum
 
     ''' <summary>
@@ -120,6 +123,7 @@ Public Class DatasetExcelConversion
     Public Enum PaperOrientation As Integer
         Portrait = 1
         Landscape = 2
+        xlLandscape = Landscape
     End Enum
 
     Public Property Formulas() As Generic.Dictionary(Of Integer, String)
@@ -324,7 +328,7 @@ Public Class DatasetExcelConversion
     End Sub
 
 
-    Public Sub ConvertDataSetToFile(ByVal ds As DataSet, ByVal ColumnsToLock() As String, ByVal RowNumsToLock() As Integer, ByVal FileName As String, ByRef bOpen As Boolean, Optional ByRef PB As ProgressBar = Nothing)
+    Public Sub ConvertDataSetToFile(ByVal ds As DataSet, ByVal ColumnsToLock() As String, ByVal RowNumsToLock() As Integer, ByVal FileName As String, Optional ByRef bOpen As Boolean = False, Optional ByRef PB As ProgressBar = Nothing)
         mPB = PB
         mDS = ds
         mColumnsToLock = ColumnsToLock

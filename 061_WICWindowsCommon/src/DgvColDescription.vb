@@ -10,20 +10,35 @@ Public Class DgvColDescription
         HdrCenterBdyRight
         HdrRightBdyCenter
         HdrRightBdyRight
+        NotSet = [Default]
+        Center = HdrCenterBdyCenter
+        Right = HdrRightBdyRight
+        MiddleRight = HdrRightBdyRight
     End Enum
     Public Enum ColumnType
         Regular
         Checkbox
         ComboBox
+        TextBox = Regular
+        TextBoxColumn = Regular
+        Bound = Regular
+        Unbound = Regular
     End Enum
     Public Enum Editability
         Editable
         ReadonlyWhite
         ReadonlyGray
+        None = Editable
+        [ReadOnly] = ReadonlyGray
+        No = ReadonlyGray
     End Enum
     Public Enum Show
         Invisible
         Visible
+        Yes = Visible
+        No = Invisible
+        Hidden = Invisible
+        Never = Invisible
     End Enum
 #Region "Members"
     Private mName As String
@@ -38,8 +53,15 @@ Public Class DgvColDescription
     Private mFormatString As String
     Private mSortMode As System.Windows.Forms.DataGridViewColumnSortMode
     Private mHeaderText As String
+    Private mIndex As Integer = -1
 #End Region
 #Region "Properties"
+    ''' <summary>Index of the grid column that Setup last built from this description; -1 before.</summary>
+    Public ReadOnly Property Index As Integer
+        Get
+            Return mIndex
+        End Get
+    End Property
     Public ReadOnly Property Name As String
         Get
             Return mName
@@ -175,7 +197,7 @@ Public Class DgvColDescription
     ''' DgvColDescription.
     ''' </summary>
     Public Shared Sub Setup(ByVal dgv As System.Windows.Forms.DataGridView, ByVal cols As Type, _
-                            ByVal StandardEditableGridProps As Boolean, ByVal AutoSizeHdrs As Boolean, ByVal StandardGridProps As Boolean)
+                            ByVal StandardEditableGridProps As Boolean, ByVal AutoSizeHdrs As Boolean, Optional ByVal StandardGridProps As Boolean = False)
         Dim f As System.Reflection.FieldInfo()
         Dim d As DgvColDescription
         Dim c As System.Windows.Forms.DataGridViewColumn
@@ -260,6 +282,7 @@ Public Class DgvColDescription
             End Select
 
             dgv.Columns.Add(c)
+            d.mIndex = c.Index
             ' A width of 1, which is the constructor default, means "fit to content".
             ' GetPreferredWidth measures the cells in the grid, so this must come after
             ' Columns.Add.

@@ -55,6 +55,12 @@ Public Class Screen
         Cancel = ButtonCancel
         Forward = ButtonNext
         OK = ButtonOk
+        BackButton = ButtonPrevious
+        ForwardButton = ButtonNext
+        OKButton = ButtonOk
+        CancelButton = ButtonCancel
+        Backward = ButtonPrevious
+        Accept = ButtonOk
     End Enum
     Public Enum NavigationStyleTypeEnum As Integer
         NavNone = 0
@@ -64,6 +70,9 @@ Public Class Screen
         [Next] = NavNext
         Next_Previous = NavPrevNext
         DoneOnly = NavNone
+        ForwardNavigation = NavNext
+        BackwardNavigation = NavPrevNext
+        NavigationNotAllowed = NavNone
     End Enum
     Public Enum ScreenTypeEnum As Integer
         Text = 0
@@ -71,6 +80,8 @@ Public Class Screen
         SignaturePrompt = Signature
         Large = Signature
         Standard = Text
+        Graphic = Signature
+        Capture = Signature
     End Enum
     Public Property ScreenType() As ScreenTypeEnum
         Get

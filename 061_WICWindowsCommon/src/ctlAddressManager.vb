@@ -27,6 +27,15 @@ Public NotInheritable Class ctlAddressManager
         OwnerPhysicalAddress
         OwnerMailingAddress
         OwnerBankingAddress
+        PHYSICAL = OwnerPhysicalAddress
+        Phys = OwnerPhysicalAddress
+        MAIL = OwnerMailingAddress
+        BOTH = OwnerBankingAddress
+        Contact = OwnerBankingAddress
+        ParentPhysical = VendorPhysicalAddress
+        ParentMail = VendorMailingAddress
+        ParentBank = VendorBankingAddress
+        Generic = General
     End Enum
     Public Event AddressFound(ByVal sender As Object)
 

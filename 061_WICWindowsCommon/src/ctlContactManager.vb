@@ -32,6 +32,7 @@ Public NotInheritable Class ctlContactManager
         AuthorizedAgentWithTypeChoice
         NewVendorContactWithTypeChoice
         NewVendorContact
+        EmployeeContact = Corporate
 
     End Enum
 

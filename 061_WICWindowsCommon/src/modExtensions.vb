@@ -13,7 +13,7 @@ Public Module modExtensions
 
     <Extension()>
     Function GetValueAsCVSDecimal(d As UltraNumericEditorControl) As String
-        ' An empty string stands for DBNull, matching what SetValueFromCVSDecimal turns back
+        ' An empty string stands for DBNull, matching what SetValueFromSOLMETORDecimal turns back
         ' into DBNull.
         If IsDBNull(d.Value) Then Return ""
 
@@ -23,7 +23,7 @@ Public Module modExtensions
     End Function
 
     <Extension()>
-    Sub SetValueFromCVSDecimal(une As UltraNumericEditorControl, sDecimal As String)
+    Sub SetValueFromSOLMETORDecimal(une As UltraNumericEditorControl, sDecimal As String)
         Dim dec As Decimal
 
         ' Empty or unparseable text clears the editor to DBNull instead of throwing.

@@ -32,6 +32,8 @@ Public Class ContextMenu
     Public Enum WicMenuTypeEnum
         mtSystemOutputs
         mtSystemTools
+        Outputs = mtSystemOutputs
+        Tools = mtSystemTools
     End Enum
 #End Region
 

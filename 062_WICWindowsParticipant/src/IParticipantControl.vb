@@ -9,6 +9,7 @@ Public Enum ApplicationMode
     amClinic
     amCentralAdministrativeSite
     amStateOffice
+    Normal = amClinic
 End Enum
 
 Public Interface IParticipantControl

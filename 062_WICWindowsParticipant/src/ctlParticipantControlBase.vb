@@ -20,6 +20,7 @@ Public Class ctlParticipantControlBase
         CertGuidedScript
         Inquiry = ParticipantFolder
         Certification = CertGuidedScript
+        Edit = ParticipantFolder
     End Enum
 
 #End Region

@@ -58,6 +58,8 @@ Public Class frmEducationContact
     Public Enum EducationTypeEnum
         Primary = 1
         Secondary = 2
+        Certification = Primary
+        MidCert = Secondary
     End Enum
 
 #End Region

@@ -206,7 +206,7 @@ Public Class frmInterviewAgencyTargettingQuestions
                 Case (WIC.Security.FeatureTypeEnum.AgencyInterviewQuestions)
                     SetHelpTopic(GetHelpPath(MainExecutableEnum.Interviews, MainExecutableModeEnum.Normal), "101600")
                 Case (WIC.Security.FeatureTypeEnum.AgencyInterviewTarget)
-                    SetHelpTopic(GetHelpPath(MainExecutableEnum.WIC, Normal), "402300")
+                    SetHelpTopic(GetHelpPath(MainExecutableEnum.WIC, MainExecutableModeEnum.Normal), "402300")
             End Select
         Catch ex As Exception
             HandleException(ex, Me.Text)

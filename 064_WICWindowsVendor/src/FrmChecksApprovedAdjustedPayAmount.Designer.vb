@@ -18,7 +18,7 @@ Partial Class frmChecksApprovedAdjustedPayAmount
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents btnPrint As System.Windows.Forms.Button
     Friend WithEvents ugChecksApproved As Infragistics.Win.UltraWinGrid.UltraGrid
-    Private WithEvents dgChecksApproved As WIC.Windows.Common.ReadOnlyListDataGrid
+    Private WithEvents dgChecksApproved As WIC.Windows.Common.DataGrid
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
@@ -29,7 +29,7 @@ Partial Class frmChecksApprovedAdjustedPayAmount
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmChecksApprovedAdjustedPayAmount))
         DateButton2 = New Infragistics.Win.UltraWinSchedule.CalendarCombo.DateButton
         Me.grpApprovedChecks = New WIC.Windows.Common.GroupBox(Me.components)
-        Me.dgChecksApproved = New WIC.Windows.Common.ReadOnlyListDataGrid
+        Me.dgChecksApproved = New WIC.Windows.Common.DataGrid
         Me.ugChecksApproved = New Infragistics.Win.UltraWinGrid.UltraGrid
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnOK = New System.Windows.Forms.Button

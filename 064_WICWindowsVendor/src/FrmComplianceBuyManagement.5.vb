@@ -15,7 +15,7 @@ Partial Public Class frmComplianceBuyManagement
     Private Sub btnVoid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVoid.Click
         Cursor = Cursors.WaitCursor
         Try
-            If ApplicationManager.CurrentStaffMember.HasPermission(FeatureTypeEnum.Vendors, AccessLevelTypeEnum.Edit) Then
+            If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Edit, FeatureTypeEnum.Vendors) Then
                 ' DefaultButton2 makes No the default answer, so pressing Enter does not void.
                 If MsgBox(ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.VoidCB), MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Yes Then
                     Dim thisTranslator As New DRALENIA.BPDS.DataAccess.Translator

@@ -1184,7 +1184,7 @@ Public Class LetterMailMergeGenerator
         ' This is counted once per vendor, before the item loop, from the vendor's recorded events
         ' of type StampReplacement. The result is written as lower-case ordinal words.
         Dim vendorEventList As VendorEvents = ServiceAgents.Instance.VendorServicesAgent.GetVendorEvents(CInt(mVendorInfo.Vendor.VendorId))
-        replacedStampCount = vendorEventList.GetCount(VendorEvent.VendorEventTypes.StampReplacement)
+        replacedStampCount = vendorEventList.GetCount(OccurenceTypeEnum.StampReplacement)
 
         For Each VendorLetterItem As VendorLetterItem In VendorLetterItems
             VendorLetterItem.OutputFileName = "VL" & mVendorInfo.Vendor.VendorId & "ST100.doc"

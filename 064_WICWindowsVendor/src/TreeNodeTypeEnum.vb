@@ -11,4 +11,5 @@ Public Enum TreeNodeTypeEnum
 
     ''' <summary>Followup activity under event</summary>   
     tntFollowupActivity
+    tntActivity = tntFollowupActivity
 End Enum

@@ -145,7 +145,7 @@ Public Class VendorTreeLoader
         Dim aTreeNode As WicTreeNode = Nothing
         If tvNode.Nodes.Count > 0 Then
             For Each aTreeNode In tvNode.Nodes
-                If aTreeNode.NodeInfo.TypeId = OccurenceType.Audit Then
+                If aTreeNode.NodeInfo.TypeId = OccurenceTypeEnum.Audit Then
                     Return aTreeNode
                 Else
                     FindAuditNodes(aTreeNode)

@@ -198,7 +198,7 @@ Public Class ctlComplianceBuyCheckReturndDetail
                             violationId = Me.ReturnedComplianceBuyCheck.ReturnedCompCheckViolations(checkViolationsIndex).ViolationId
                             relationships = New FollowupRelationships
                             violationTranslator = New Translator
-                            violationTranslator.fromXML(ServiceInstance.VendorServices().GetFollowupRelationships(violationId), relationships)
+                            violationTranslator.fromXML(ServiceAgents.ServiceInstance.VendorServices().GetFollowupRelationships(violationId), relationships)
                             ' A violation with any followup relationship is recorded so
                             ' CellBeginEdit can warn before it is changed.
                             If (relationships.Count > 0) Then
@@ -260,7 +260,7 @@ Public Class ctlComplianceBuyCheckReturndDetail
         If mOutsideInvestigators.Count > 0 Then
             mOutsideInvestigators.Sort("Description", SortDirection.Ascending)
         End If
-        mInternalInvestigators = ServiceInstance.VendorServices().GetComplianceBuyInvestigator()
+        mInternalInvestigators = ServiceAgents.ServiceInstance.VendorServices().GetComplianceBuyInvestigator()
 
         Dim foodDispositionTypes As DictionaryListItems = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.CompBuyFoodDisposition, True, False)
         If foodDispositionTypes.Count > 0 Then
@@ -1121,7 +1121,7 @@ Public Class ctlComplianceBuyCheckReturndDetail
 
             End If
 
-            If mProgramMode = Edit Then
+            If mProgramMode = FormModeTypeEnum.Edit Then
                 If Me.mEditOperation = False Then
                     'Need to get the violations data from previously saved check.
                     Me.ReturnedComplianceBuyCheck = mReturnedComplianceBuy.ReturnedComplianceBuyChecks(mSequence - 1)
@@ -1134,7 +1134,7 @@ Public Class ctlComplianceBuyCheckReturndDetail
                     Me.SetValues()
                 End If
             End If
-            If mProgramMode = View Then
+            If mProgramMode = FormModeTypeEnum.View Then
                 Me.ReturnedComplianceBuyCheck = mReturnedComplianceBuy.ReturnedComplianceBuyChecks(mSequence - 1)
                 EnableDisableControlsforEditMode(False)
                 Me.SetValues()
@@ -1259,7 +1259,7 @@ Public Class ctlComplianceBuyCheckReturndDetail
                 Dim strfoodInstrumentInUseIndicator As String = String.Empty
                 Dim strComplianceBuyIndicator As String = String.Empty
                 tempSerial = CInt(Val(Me.umeCheckNumber.Text.Trim))
-                tempCBFI = ServiceInstance.VendorServices.GetComplainceBuyFI(tempSerial)
+                tempCBFI = ServiceAgents.ServiceInstance.VendorServices.GetComplainceBuyFI(tempSerial)
                 If tempCBFI <> "" Then
                     ' The reply is "indicator,inUse" and must contain a comma. For example, "N,Y"
                     ' gives a compliance buy indicator of "N" and an in-use flag of "Y". Only "Y",
@@ -1274,7 +1274,7 @@ Public Class ctlComplianceBuyCheckReturndDetail
 
 
                 Dim returnedComplianceBuyChecksXML As String
-                returnedComplianceBuyChecksXML = ServiceInstance.VendorServices.GetReturnedComplianceBuyChecksBySerialNo(CInt(Me.umeCheckNumber.Text))
+                returnedComplianceBuyChecksXML = ServiceAgents.ServiceInstance.VendorServices.GetReturnedComplianceBuyChecksBySerialNo(CInt(Me.umeCheckNumber.Text))
                 If returnedComplianceBuyChecksXML <> "" Then
                     xmlTranslator.fromXML(returnedComplianceBuyChecksXML, existingChecks)
                 End If
@@ -1303,7 +1303,7 @@ Public Class ctlComplianceBuyCheckReturndDetail
 
                 ' Check serial number against Food Instruments table.
 
-                CCbuyCheckType = ServiceInstance.VendorServices.CheckReturnBuyComplianceBuySerialNo(Me.umeCheckNumber.Text)
+                CCbuyCheckType = ServiceAgents.ServiceInstance.VendorServices.CheckReturnBuyComplianceBuySerialNo(Me.umeCheckNumber.Text)
 
                 If CCbuyCheckType <> "" Then
                     xmlTranslator.fromXML(CCbuyCheckType, foundCheck)

@@ -203,7 +203,7 @@ Public Class ctlCorporationBusiness
     Private Sub txtTradeName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTradeName.KeyPress
         ' Trade name keys pass only IsAlphaCharacter, without the extra characters allowed in the
         ' name fields.
-        e.Handled = Not IsAlphaCharacter(AscW(e.KeyChar))
+        e.Handled = Not WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar))
     End Sub
 
     Private Sub txtAddress1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAddress1.KeyPress
@@ -217,23 +217,23 @@ Public Class ctlCorporationBusiness
     Private Sub txtTitle_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTitle.KeyPress
         ' A key is kept if IsSpecialCharacters or IsAlphaCharacter accepts it. Setting Handled to
         ' True drops the key.
-        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or IsAlphaCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtSalutation_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSalutation.KeyPress
-        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or IsAlphaCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtFirstName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFirstName.KeyPress
-        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or IsAlphaCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtLastName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLastName.KeyPress
-        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or IsAlphaCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtCity_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCity.KeyPress
-        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or IsAlphaCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtEmail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEmail.KeyPress
@@ -257,7 +257,7 @@ Public Class ctlCorporationBusiness
             End If
 
             If Not sendeeemail Then
-                e.Handled = Not IsEmailCharacter(AscW(e.KeyChar))
+                e.Handled = Not WIC.Common.Utilities.IsEmailCharacter(AscW(e.KeyChar))
             Else
                 e.Handled = True
 

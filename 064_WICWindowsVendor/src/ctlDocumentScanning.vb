@@ -160,7 +160,7 @@ Public Class ctlDocumentScanning
                 ' One filter is reused, and its value is overwritten for each image.
                 searchFilters.Add(New Filter("ExternalID", OperatorType.Equal, ""), ComparerType.None)
                 For Each objVI As VendorImage In mVendorImageItems
-                    searchFilters(0).Value = objVI.DocumentImageTypeCd
+                    searchFilters.Item(0).Value = objVI.DocumentImageTypeCd
                     Dim results As DictionaryListItems = mDictList.Search(searchFilters)
                     ' The type code is matched against ExternalID in the document image type
                     ' dictionary. With no match, Description is left as it came from the service.

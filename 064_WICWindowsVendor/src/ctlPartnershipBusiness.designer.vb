@@ -1,5 +1,5 @@
 Partial Class ctlPartnershipBusiness
-    Inherits WIC.Windows.Common.AppWizUserControlBase
+    Inherits WIC.Windows.Vendor.AppWizUserControlBase
 
     'UserControl overrides dispose to clean up the component list.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -214,36 +214,36 @@ Public Class ctlPartnershipBusiness
 
     Private Sub txtTradeName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTradeName.KeyPress
         ' Setting Handled to True drops the keystroke before it reaches the box.
-        e.Handled = Not IsAddressValid(AscW(e.KeyChar))
+        e.Handled = Not WIC.Common.Utilities.IsAddressValid(AscW(e.KeyChar))
     End Sub
 
     Private Sub txtAddress1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAddress1.KeyPress
-        e.Handled = Not IsAddressValid(AscW(e.KeyChar))
+        e.Handled = Not WIC.Common.Utilities.IsAddressValid(AscW(e.KeyChar))
     End Sub
 
     Private Sub txtAddress2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAddress2.KeyPress
-        e.Handled = Not IsAddressValid(AscW(e.KeyChar))
+        e.Handled = Not WIC.Common.Utilities.IsAddressValid(AscW(e.KeyChar))
     End Sub
 
     Private Sub txtTitle_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTitle.KeyPress
         ' A key is kept if either test accepts it.
-        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or IsAlphaCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtSalutation_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSalutation.KeyPress
-        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or IsAlphaCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtFirstName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFirstName.KeyPress
-        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or IsAlphaCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtLastName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLastName.KeyPress
-        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or IsAlphaCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtCity_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCity.KeyPress
-        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or IsAlphaCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (IsSpecialCharacters(AscW(e.KeyChar)) Or WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtEmail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEmail.KeyPress
@@ -264,7 +264,7 @@ Public Class ctlPartnershipBusiness
             End If
 
             If Not isAt Then
-                e.Handled = Not IsEmailCharacter(AscW(e.KeyChar))
+                e.Handled = Not WIC.Common.Utilities.IsEmailCharacter(AscW(e.KeyChar))
             Else
                 e.Handled = True
             End If

@@ -1,5 +1,5 @@
 Partial Public Class ctlStoreInfo
-    Inherits Windows.AppWizUserControlBase
+    Inherits AppWizUserControlBase
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.

@@ -210,23 +210,23 @@ Partial Public Class ctlStoreInfo
     Private Sub txtBankTransitNumber_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBankTransitNumber.KeyPress
         ' Setting Handled drops any key that Utilities.IsNumericCharacter rejects. The same filter
         ' is used on the other ID and number boxes.
-        e.Handled = Not (Utilities.IsNumericCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtFederalIDNumber_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        e.Handled = Not (Utilities.IsNumericCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtAccountNumber_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAccountNumber.KeyPress
-        e.Handled = Not (Utilities.IsNumericCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtHealthID_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtHealthID.KeyPress
-        e.Handled = Not (Utilities.IsNumericCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub txtStateSalesTaxNumber_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtStateSalesTaxNumber.KeyPress
-        e.Handled = Not (Utilities.IsNumericCharacter(AscW(e.KeyChar)))
+        e.Handled = Not (WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar)))
     End Sub
 
     Private Sub chkScanners_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkScanners.CheckedChanged
@@ -357,7 +357,7 @@ Partial Public Class ctlStoreInfo
 
     Private Sub txtFoodStampNumber_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFoodStampNumber.KeyPress
         Try
-            e.Handled = Not (Utilities.IsNumericCharacter(AscW(e.KeyChar)))
+            e.Handled = Not (WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar)))
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
             Exit Sub

@@ -12,7 +12,7 @@ Imports wicFoodInstruments = WIC.FoodInstruments
 Imports WIC.CaseloadMgmt
 
 Public Class frmAdministrativeFine
-    Inherits WIC.Windows.Common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
 #Region "Declarations"
     Private mTranslator As New Translator
@@ -235,7 +235,7 @@ Public Class frmAdministrativeFine
     Public Overrides Function CheckPreConditionsOK() As Boolean
 
         ' True only when the form was built with an event of the AdministrativeFine type.
-        If (Not mParentEvent Is Nothing) AndAlso mParentEvent.Type = WIC.Vendor.Occurence.OccurenceTypes.AdministrativeFine Then
+        If (Not mParentEvent Is Nothing) AndAlso mParentEvent.Type = OccurenceTypeEnum.AdministrativeFine Then
             Return True
         Else
             Return False

@@ -4,7 +4,7 @@ Imports WIC.Vendor
 Imports WIC.Windows.Common.frmUtilityBase
 Imports WIC.LocalCache.Dictionary
 Public Class frmAppeal
-    Inherits WIC.Windows.Common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
 #Region "Private Procecdures"
 

@@ -2,7 +2,7 @@ Imports WIC.Windows.Common
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmCollection
-    Inherits WIC.Windows.Common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

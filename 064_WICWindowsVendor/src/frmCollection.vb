@@ -10,7 +10,7 @@ Imports WIC.Common
 ''' the total due. It records a new check payment or shows a saved one.
 ''' </summary>
 Public Class frmCollection
-    Inherits WIC.Windows.Common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
     ''' <summary>
     ''' These are the summary rows. They are filled by CheckPreConditionsOK or AncestorDescenders,

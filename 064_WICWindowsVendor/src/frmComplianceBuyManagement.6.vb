@@ -58,7 +58,7 @@ Partial Public Class frmComplianceBuyManagement
             Dim ItemErrorLst As List(Of String)
             If EditableGrid.RowCount > 7 Then
                 BrokenRules.Add( _
-                   Rule.LevelTypeEnum.Error, _
+                   DRALENIA.BPDS.Rule.LevelTypeEnum.Error, _
                    String.Format("Number of records exceeds the maximum of 7 on {0}", BenefitHeader(EditableGrid)), _
                     "", CStr(EditableGrid.Tag))
             End If
@@ -123,25 +123,25 @@ Partial Public Class frmComplianceBuyManagement
             ' A count of one and a count above one use different resource messages for the
             ' singular and plural wording.
             If QtyErrorCount = 1 Then
-                BrokenRules.Add(Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10604, New String() {QtyHeader(QtyErrorCount) & " on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
+                BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10604, New String() {QtyHeader(QtyErrorCount) & " on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
             ElseIf QtyErrorCount > 1 Then
-                BrokenRules.Add(Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10624, New String() {QtyHeader(QtyErrorCount) & " on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
+                BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10624, New String() {QtyHeader(QtyErrorCount) & " on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
             End If
 
             If QtyZeroCount = 1 Then
-                BrokenRules.Add(Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10667, New String() {QtyHeader(1), "zero on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
+                BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10667, New String() {QtyHeader(1), "zero on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
             ElseIf QtyZeroCount > 1 Then
-                BrokenRules.Add(Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10672, New String() {QtyHeader(1), "zero on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
+                BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10672, New String() {QtyHeader(1), "zero on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
             End If
 
             If ItemErrorCount = 1 Then
-                BrokenRules.Add(Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10603, New String() {ItemHeader(ItemErrorCount) & " on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
+                BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10603, New String() {ItemHeader(ItemErrorCount) & " on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
             ElseIf ItemErrorCount > 1 Then
-                BrokenRules.Add(Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10623, New String() {ItemHeader(ItemErrorCount) & " on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
+                BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10623, New String() {ItemHeader(ItemErrorCount) & " on " & BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
             End If
 
             If ItemErrorLst.Count > 0 Then
-                BrokenRules.Add(Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10674, New String() {ItemHeader(1), BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
+                BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, WIC.Common.ResourceManager.GetString(10674, New String() {ItemHeader(1), BenefitHeader(EditableGrid)}), "", CStr(EditableGrid.Tag))
             End If
         Next
     End Sub
@@ -188,9 +188,9 @@ Partial Public Class frmComplianceBuyManagement
         ' The non-EBT void also records the current staff member's name. Both calls rely on
         ' mComplianceBuy having been set.
         If BusinessRules.ComplianceBuyEBT = False Then
-            ServiceInstance.VendorServices.VoidComplianceBuy(Me.mComplianceBuy.StateWicId, ApplicationManager.CurrentStaffMember.Identity.Name)
+            ServiceAgents.ServiceInstance.VendorServices.VoidComplianceBuy(Me.mComplianceBuy.StateWicId, ApplicationManager.CurrentStaffMember.Identity.Name)
         Else
-            ServiceInstance.VendorServices.VoidEBTComplianceBuy(Me.mComplianceBuy.StateWicId)
+            ServiceAgents.ServiceInstance.VendorServices.VoidEBTComplianceBuy(Me.mComplianceBuy.StateWicId)
         End If
     End Sub
 #End Region

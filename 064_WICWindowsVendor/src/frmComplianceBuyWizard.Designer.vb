@@ -1,5 +1,5 @@
 Partial Class frmComplianceBuyWizard
-    Inherits WIC.Windows.Common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
     'Form overrides dispose to clean up the component list.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

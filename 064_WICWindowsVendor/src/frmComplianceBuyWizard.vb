@@ -113,7 +113,7 @@ Partial Public Class frmComplianceBuyWizard
                 ' Display mode needs an existing occurrence, whose OccurenceID keys the stored
                 ' compliance buy.
                 Dim occurenceID As Integer = mOccurence.OccurenceID
-                xmlTranslator.fromXML(ServiceInstance.VendorServices.GetComplianceBuy(occurenceID), mComplianceBuy)
+                xmlTranslator.fromXML(ServiceAgents.ServiceInstance.VendorServices.GetComplianceBuy(occurenceID), mComplianceBuy)
                 ctlParticipantInfo.ComplianceBuy = mComplianceBuy
 
                 ctlParticipantInfo.Enabled = False
@@ -121,7 +121,7 @@ Partial Public Class frmComplianceBuyWizard
                 btnCancel.Visible = False
                 btnSend.Visible = False
                 Dim chkStatus As String = String.Empty
-                xmlTranslator.fromXML(ServiceInstance.VendorServices.HasUnvoidedChecks(mComplianceBuy.StateWicId), chkStatus)
+                xmlTranslator.fromXML(ServiceAgents.ServiceInstance.VendorServices.HasUnvoidedChecks(mComplianceBuy.StateWicId), chkStatus)
                 ' Enable void button if in system 
                 btnVoid.Enabled = CBool(chkStatus)
                 Me.CancelButton = btnClose
@@ -135,7 +135,7 @@ Partial Public Class frmComplianceBuyWizard
                     .ActionDate = mOccurence.ActionDate
                     .UpdateRecordCode = mOccurence.UpdateRecordCode
                     ' A new buy gets its StateWicId from the vendor service, not from user input.
-                    .StateWicId = ServiceInstance.VendorServices.GetParticipantId
+                    .StateWicId = ServiceAgents.ServiceInstance.VendorServices.GetParticipantId
                     .ProgramCode = WICProgramCode
                 End With
                 ctlParticipantInfo.ComplianceBuy = mComplianceBuy
@@ -148,7 +148,7 @@ Partial Public Class frmComplianceBuyWizard
 
             If mComplianceBuy.HouseHoldID.Length > 0 Then
                 mHouseHold = New WIC.Participant.Household
-                xmlTranslator.fromXML(ServiceInstance.ParticipantServices.GetHousehold(mComplianceBuy.HouseHoldID), mHouseHold)
+                xmlTranslator.fromXML(ServiceAgents.ServiceInstance.ParticipantServices.GetHousehold(mComplianceBuy.HouseHoldID), mHouseHold)
             End If
 
             ' The Setup button appears when an Edit session has any EBT-capable clinic, or when
@@ -200,7 +200,7 @@ Partial Public Class frmComplianceBuyWizard
                 foodPres = New WIC.FoodInstruments.FoodPrescriptions()
                 ' Prescriptions are fetched by state WIC ID, first date to use and date of birth,
                 ' and nothing in this form fetches them again after these change.
-                xmlTranslator.fromXML(ServiceInstance.FoodInstrumentServices.GetFoodPrescriptions(mComplianceBuy.StateWicId, mComplianceBuy.FirstDateToUse, mComplianceBuy.DateOfBirth), foodPres)
+                xmlTranslator.fromXML(ServiceAgents.ServiceInstance.FoodInstrumentServices.GetFoodPrescriptions(mComplianceBuy.StateWicId, mComplianceBuy.FirstDateToUse, mComplianceBuy.DateOfBirth), foodPres)
                 mParticipant.FoodPrescriptions = foodPres
                 mComplianceBuy.FoodPrescriptions = foodPres
                 ctlFoodPrescription.Participant = mParticipant
@@ -256,7 +256,7 @@ Partial Public Class frmComplianceBuyWizard
     ''' Participant and Member are reused and overwritten, not replaced.
     ''' </summary>
     Private Sub LoadParticipant()
-        Dim newPPI As PostPartumInfant
+        Dim newPPI As WIC.Participant.PostPartumInfant
 
         If IsNothing(mParticipant) Then
             mParticipant = New WIC.Participant.Participant
@@ -278,10 +278,10 @@ Partial Public Class frmComplianceBuyWizard
                 .GenderCode = "F"
 
                 If .WicStatusCode = WIC.Common.Enums.WicStatusCode.BreastFeeding Then
-                    newPPI = New PostPartumInfant
+                    newPPI = New WIC.Participant.PostPartumInfant
                     newPPI.AmountBreastfeedingCode = "1"
                     If mParticipant.PostPartumInfants Is Nothing Then
-                        mParticipant.PostPartumInfants = New PostPartumInfants
+                        mParticipant.PostPartumInfants = New WIC.Participant.PostPartumInfants
                     End If
                     mParticipant.PostPartumInfants.Add(newPPI)
                 End If
@@ -299,7 +299,7 @@ Partial Public Class frmComplianceBuyWizard
         Me.Cursor = Cursors.WaitCursor
         Try
             ' Check access level before performing any process
-            If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Modify, FeatureTypeEnum.Benefit) Then
+            If ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Modify, WIC.Security.FeatureTypeEnum.Benefit) Then
                 ' DefaultButton2 makes No the default answer, so pressing Enter does not void.
                 If MsgBox(ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.VoidConfirm), MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, Me.Text) = MsgBoxResult.Yes Then
                     'void EBT first, if necessary.
@@ -452,7 +452,7 @@ Partial Public Class frmComplianceBuyWizard
             ' missing list skips the service call. btnIssueEBT_Click also calls this method with
             ' Nothing arguments, which it does not read.
             If mComplianceBuy.FoodPrescriptions IsNot Nothing AndAlso mComplianceBuy.FoodPrescriptions.Count > 0 Then
-                ServiceInstance.FoodInstrumentServices.DeleteFoodPrescriptions(mComplianceBuy.StateWicId)
+                ServiceAgents.ServiceInstance.FoodInstrumentServices.DeleteFoodPrescriptions(mComplianceBuy.StateWicId)
             End If
 
             Me.DialogResult = DialogResult.Cancel
@@ -514,7 +514,7 @@ Partial Public Class frmComplianceBuyWizard
                 Dim xmlAttr As String = String.Empty
                 Dim xmlResp As String
                 xmlTranslator.toXML(mHouseHold, xmlAttr)
-                xmlResp = ServiceInstance.ParticipantServices.SaveHousehold(xmlAttr)
+                xmlResp = ServiceAgents.ServiceInstance.ParticipantServices.SaveHousehold(xmlAttr)
                 ' The saved reply is read back into mHouseHold before its HouseholdId is used by
                 ' LoadEbtFromSpirit and stored on the compliance buy below.
                 xmlTranslator.fromXML(xmlResp, mHouseHold)
@@ -716,14 +716,14 @@ Partial Public Class frmComplianceBuyWizard
         If mParentId > 0 Then
             'need to save a followup activity
             Dim fua As New WIC.Vendor.FollowupActivity
-            Dim xmlResp As String = ServiceInstance.VendorServices.SaveComplianceBuyFollowup(mOccurence.StartDate, mParentId, mParentIsAnEvent, xmlAttr)
+            Dim xmlResp As String = ServiceAgents.ServiceInstance.VendorServices.SaveComplianceBuyFollowup(mOccurence.StartDate, mParentId, mParentIsAnEvent, xmlAttr)
             xmlTranslator.fromXML(xmlResp, fua)
             mComplianceBuy.ComplianceBuyId = fua.FollowUpActivityId
             mOccurence = fua
         Else
             'need to save a VendorEvent
             Dim ve As New WIC.Vendor.VendorEvent
-            Dim xmlResp As String = ServiceInstance.VendorServices.SaveComplianceBuy(mOccurence.StartDate, mOccurence.Description, xmlAttr)
+            Dim xmlResp As String = ServiceAgents.ServiceInstance.VendorServices.SaveComplianceBuy(mOccurence.StartDate, mOccurence.Description, xmlAttr)
             xmlTranslator.fromXML(xmlResp, ve)
             mComplianceBuy.ComplianceBuyId = ve.EventId
             mOccurence = ve
@@ -739,7 +739,7 @@ Partial Public Class frmComplianceBuyWizard
     ''' name.
     ''' </summary>
     Private Sub VoidComplianceBuy()
-        ServiceInstance.VendorServices.VoidComplianceBuy(mComplianceBuy.StateWicId, ApplicationManager.CurrentStaffMember.Identity.Name)
+        ServiceAgents.ServiceInstance.VendorServices.VoidComplianceBuy(mComplianceBuy.StateWicId, ApplicationManager.CurrentStaffMember.Identity.Name)
     End Sub
 #End Region
 

@@ -57,7 +57,7 @@ Public Class frmCorrectiveAction
     End Sub
 
     Private Sub LoadData()
-        Dim lData As WIC.Vendor.CorrectiveAction = VendorServicesAgent.GetCorrectiveAction(Me.mOccurence.OccurenceID)
+        Dim lData As WIC.Vendor.CorrectiveAction = ServiceAgents.Instance.VendorServicesAgent.GetCorrectiveAction(Me.mOccurence.OccurenceID)
 
         'With occurence and corrective action
         Me.uccActionDate.Value = lData.PlanDate
@@ -114,7 +114,7 @@ Public Class frmCorrectiveAction
             lObject.VendorID = Me.mOccurence.VendorId
             lObject.ExternalID = CStr(Me.cboAction.SelectedValue)
             ' The returned occurrence replaces the local one.
-            mOccurence = VendorServicesAgent.SaveCorrectiveAction(Me.mOccurence.StartDate, Me.mParentId, Me.mParentIsAnEvent, lObject)
+            mOccurence = ServiceAgents.Instance.VendorServicesAgent.SaveCorrectiveAction(Me.mOccurence.StartDate, Me.mParentId, Me.mParentIsAnEvent, lObject)
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception

@@ -3,7 +3,7 @@ Option Strict On
 Imports WIC.Common.ResourceManager
 
 Public Class frmCostContainmentVerification
-    Inherits Common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
     Private mPeerGroups As WIC.Vendor.PeerGroups
     Private mTranslator As New DRALENIA.BPDS.DataAccess.Translator

@@ -201,7 +201,7 @@ Public Class frmEducationalBuy
                     lobjVendorEducationalBuy = New VendorEvent
                     lobjVendorEducationalBuy.StartDate = Today()
                     lobjVendorEducationalBuy.VendorId = mVendorID
-                    lobjVendorEducationalBuy.Type = VendorEventType.VendorEducationalBuy
+                    lobjVendorEducationalBuy.Type = OccurenceTypeEnum.VendorEducationalBuy
                     lobjVendorEducationalBuy.Description = "Educational Buy"
                     Me.Occurence = lobjVendorEducationalBuy
                 End If

@@ -11,7 +11,7 @@ Imports Wic.ServiceAgents
 
 
 Public Class frmFinalDisposition
-    Inherits WIC.Windows.Common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
     Private Const Title As String = "Final Disposition"
     Private Const CloseCaption As String = "Close"
@@ -41,7 +41,7 @@ Public Class frmFinalDisposition
             lst = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.FINALDISPOSITION, True, False)
 
             If lst.Count > 0 Then
-                lst.Sort("Description", SortDirection.Ascending)
+                lst.Sort("Description", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
 
                 With cboOutcomeType
                     ' A new BindingContext gives the combo its own currency manager, so its

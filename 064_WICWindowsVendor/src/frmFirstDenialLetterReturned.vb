@@ -251,7 +251,7 @@ Public Class frmFirstDenialLetterReturned
             If Me.IsViewOnly = True Then
                 '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 'load results
-                xml = ServiceInstance.VendorServices.GetFirstDenialLetterReturned(mOccurence.OccurenceID)
+                xml = ServiceAgents.ServiceInstance.VendorServices.GetFirstDenialLetterReturned(mOccurence.OccurenceID)
                 translator.fromXML(xml, mFirstDenialLetterReturned)
 
                 ' A field that is not a date leaves the control at its existing value.
@@ -296,7 +296,7 @@ Public Class frmFirstDenialLetterReturned
 
             translator.toXML(Me.mFirstDenialLetterReturned, xml)
 
-            xml = ServiceInstance.VendorServices().SaveFirstDenialLetterReturned(mOccurence.StartDate, ParentId, ParentIsAnEvent, xml)
+            xml = ServiceAgents.ServiceInstance.VendorServices().SaveFirstDenialLetterReturned(mOccurence.StartDate, ParentId, ParentIsAnEvent, xml)
 
             activityOccurence = New FollowupActivity()
             translator.fromXML(xml, activityOccurence)

@@ -1,5 +1,5 @@
 Public Class frmGenericVendorCertificationStep
-    Inherits WIC.Windows.Common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
 
 #Region "Private Members"
@@ -25,8 +25,8 @@ Public Class frmGenericVendorCertificationStep
 #Region "Form Events"
 
     Private Sub frmGenericVendorCertificationStep_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = Common.ResourceManager.Icons( _
-        Common.ResourceManager.IconResourceLocatorTypeEnum.Vendor _
+        Me.Icon = WIC.Common.ResourceManager.Icons( _
+        WIC.Common.ResourceManager.IconResourceLocatorTypeEnum.Vendor _
         )
 
         HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory + "..\help\Vendor.chm"
@@ -40,7 +40,7 @@ Public Class frmGenericVendorCertificationStep
 
         Try
             Select Case mFormMode
-                Case FormModeTypeEnum.Add
+                Case WIC.Windows.Common.FormModeTypeEnum.Add
                     'Load the LOV's
                     Dim tempDataSet As DataSet = WIC.ServiceAgents.ServiceInstance.VendorServices.GetVendorCertificationSteps
                     Dim i As Integer
@@ -57,11 +57,11 @@ Public Class frmGenericVendorCertificationStep
                     ' appear, by name, and SelectedValue is the StepID.
                     cboEvents.DataSource = mStepsDS.CertificationSteps.DefaultView
                     Me.uccEventDate.Value = Today()
-                Case FormModeTypeEnum.Edit
+                Case WIC.Windows.Common.FormModeTypeEnum.Edit
                     'This is not allowed
                     Throw New Exception("Edit is not an allowed mode for this activity.")
 
-                Case FormModeTypeEnum.View
+                Case WIC.Windows.Common.FormModeTypeEnum.View
                     Dim tempDataSet As DataSet
                     tempDataSet = WIC.ServiceAgents.ServiceInstance.VendorServices.GetCustomActivity(mOccurence.OccurenceID)
 
@@ -90,7 +90,7 @@ Public Class frmGenericVendorCertificationStep
 
             ' OK is hidden in view mode, but this guard keeps view mode from ever saving.
             If IsViewOnly Then
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                 Exit Sub
             End If
 
@@ -129,7 +129,7 @@ Public Class frmGenericVendorCertificationStep
             mOccurence = FollowupActivity
 
             ' OK is set only after a successful save; any failure keeps the dialog open.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
@@ -137,7 +137,7 @@ Public Class frmGenericVendorCertificationStep
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
 #End Region

@@ -47,7 +47,7 @@ Partial Public Class frmHiRisk_Analysis
     ''' Each background worker is mapped to a name, so a running test can be identified from the
     ''' worker that raised the event.
     ''' </summary>
-    Private mdicWorkersTestName As New Generic.Dictionary(Of BackgroundWorker, String)
+    Private mdicWorkersTestName As New Generic.Dictionary(Of ComponentModel.BackgroundWorker, String)
     Private mRows As New Generic.Dictionary(Of String, DataGridViewRow)
     Private mPreloadedVendorid As String = "-1"
     Private mFormIsDirty As Boolean = False

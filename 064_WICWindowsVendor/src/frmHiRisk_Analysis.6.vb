@@ -23,7 +23,7 @@ Partial Public Class frmHiRisk_Analysis
             ' if the work below throws.
             mTPool.Release() 'release the sempaphore and free up a thread
 
-            Dim worker As BackgroundWorker = DirectCast(sender, BackgroundWorker)
+            Dim worker As ComponentModel.BackgroundWorker = DirectCast(sender, ComponentModel.BackgroundWorker)
             Dim sTestnameCleanup As String
             ' The key holds one or more test names joined by commas and may have stray commas at
             ' either end. For example ",T1,T2," becomes "T1,T2" and then {"T1","T2"}.

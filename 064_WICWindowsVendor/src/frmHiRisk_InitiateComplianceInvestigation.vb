@@ -101,7 +101,7 @@ Public Class frmHiRisk_InitiateComplianceInvestigation
             InitializeComponent()
             InitializeControls()
             mVendorInfo = New VendorInfo
-            Dim strVendorInfo As String = ServiceInstance.VendorServices().GetVendorInfo(vendorID)
+            Dim strVendorInfo As String = ServiceAgents.ServiceInstance.VendorServices().GetVendorInfo(vendorID)
             mVendorInfo = CType(WIC.Common.Utilities.FromXMLToObject(strVendorInfo, mVendorInfo.GetType), VendorInfo)
             lblVendorName.Text = mVendorInfo.Vendor.TradeName
             lblVendorID.Text = mVendorInfo.Vendor.VendorId
@@ -163,7 +163,7 @@ Public Class frmHiRisk_InitiateComplianceInvestigation
 
                 ' mOccurence must be set before a view-only form loads, because its ID keys the
                 ' stored investigation.
-                Dim strInvestigationRecords As String = (ServiceInstance.VendorServices.GetVendorInvestigation(mOccurence.OccurenceID))
+                Dim strInvestigationRecords As String = (ServiceAgents.ServiceInstance.VendorServices.GetVendorInvestigation(mOccurence.OccurenceID))
                 Dim translator As New DataSetTranslator
                 translator.CheckForException(strInvestigationRecords)
                 Dim strReader As New IO.StringReader(strInvestigationRecords)
@@ -414,7 +414,7 @@ Public Class frmHiRisk_InitiateComplianceInvestigation
                 Dim strWriter As New IO.StringWriter
                 CType(mInvestigationRecords, System.Data.DataSet).WriteXml(strWriter, XmlWriteMode.DiffGram)
 
-                translator.CheckForException(ServiceInstance.VendorServices().SaveVendorInvestigation(strWriter.ToString))
+                translator.CheckForException(ServiceAgents.ServiceInstance.VendorServices().SaveVendorInvestigation(strWriter.ToString))
                 strWriter.Dispose()
                 Me.DialogResult = DialogResult.OK
                 Me.Close()

@@ -178,7 +178,7 @@ Partial Public Class frmInvAud_Entry
                 End If
             Next
 
-            mInvAuditFIs = VendorServicesAgent().GetInventoryAuditFIs(mAudit.InvAuditID, mRecType)
+            mInvAuditFIs = ServiceAgents.Instance.VendorServicesAgent().GetInventoryAuditFIs(mAudit.InvAuditID, mRecType)
 
             '**Display the serial numbers of the previous I & A's that are associated with this audit
             For Each mInvAuditFI In mInvAuditFIs
@@ -306,7 +306,7 @@ Partial Public Class frmInvAud_Entry
         mAudit.UserId = mProfile.UserId
         ' The header is saved first and replaced by the returned audit, because the new benefit
         ' number and entry records below take mAudit.InvAuditID from it.
-        mAudit = VendorServicesAgent().SaveInventoryAudit(mAudit)
+        mAudit = ServiceAgents.Instance.VendorServicesAgent().SaveInventoryAudit(mAudit)
 
         If (mInvAuditFIs Is Nothing) Then
             mInvAuditFIs = New InvAuditFis()
@@ -364,7 +364,7 @@ Partial Public Class frmInvAud_Entry
         Next
         ' The service is called only when something is pending.
         If (mNewInvAuditFIs.Count > 0) Then
-            VendorServicesAgent().SaveInventoryAuditfis(mNewInvAuditFIs)
+            ServiceAgents.Instance.VendorServicesAgent().SaveInventoryAuditfis(mNewInvAuditFIs)
         End If
 
         If (mInvAuditEntries Is Nothing) Then
@@ -453,7 +453,7 @@ Partial Public Class frmInvAud_Entry
         Next
 
         If (mNewInvAuditEntries.Count > 0) Then
-            VendorServicesAgent().SaveInventoryAuditEntries(mNewInvAuditEntries)
+            ServiceAgents.Instance.VendorServicesAgent().SaveInventoryAuditEntries(mNewInvAuditEntries)
         End If
 
         Me.Cursor = Cursors.Default

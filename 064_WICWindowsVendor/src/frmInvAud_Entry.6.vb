@@ -13,12 +13,6 @@ Partial Public Class frmInvAud_Entry
     Inherits DRALENIA.BPDS.Windows.Forms.Form
 
     ''' <summary>
-    ''' True when grid rows are keyed by product code; false when they are keyed by food
-    ''' distribution item description.
-    ''' </summary>
-    Public Property ByUPC As Boolean
-
-    ''' <summary>
     ''' Copies the device export to a temp file, checks every line, optionally replaces the visible
     ''' grid rows, then adds or merges one count per matched line. A step-by-step debug trail is
     ''' built throughout and saved at the end, whatever the outcome.

@@ -28,8 +28,6 @@ Partial Class frmInvAud_Entry
     Friend WithEvents lblVisitingStaffMember As System.Windows.Forms.Label
     Friend WithEvents lblDateOfVisit As System.Windows.Forms.Label
 
-    Public Property Audit() As WIC.Vendor.InvAudit
-
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()

@@ -570,7 +570,7 @@ Public Class frmInvAud_Invoices
 
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
 
-        Dim cancelButton As ButtonBase = DirectCast(Me.CancelButton, ButtonBase)
+        Dim cancelButton As Button = DirectCast(Me.CancelButton, Button)
 
         Select Case keyData
 

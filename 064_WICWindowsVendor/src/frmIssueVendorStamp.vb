@@ -79,7 +79,7 @@ Public Class frmIssueVendorStamp
 
                 ' View mode loads the recorded issuance for this occurrence and locks every field,
                 ' so the only actions left are Close and Print.
-                mIssueStampXml = ServiceInstance.VendorServices.GetStampIssuance(Me.mOccurence.OccurenceID)
+                mIssueStampXml = ServiceAgents.ServiceInstance.VendorServices.GetStampIssuance(Me.mOccurence.OccurenceID)
                 translator.fromXML(mIssueStampXml, mIssueStamp)
                 Me.umeStampNumber.Value = mIssueStamp.StampNumber
                 Me.uccStampIssuedDate.Value = mIssueStamp.IssueDate
@@ -184,7 +184,7 @@ Public Class frmIssueVendorStamp
                     ' When the vendor has a stamp waiting to be reissued, only the first returned
                     ' row is checked. The new issued date may equal that row's ISSUEDDATE but not
                     ' be earlier, and the number must equal its STAMPNUMBER.
-                    ds = ServiceInstance.VendorServices.NeedToBeReissuedVendorStamps(mVendorInfo.Vendor.VendorId)
+                    ds = ServiceAgents.ServiceInstance.VendorServices.NeedToBeReissuedVendorStamps(mVendorInfo.Vendor.VendorId)
                     If ds.Tables(0).Rows.Count > 0 Then
                         If Not Me.uccBankEffectiveDate.Value Is System.DBNull.Value AndAlso Not Me.uccStampIssuedDate.Value Is System.DBNull.Value AndAlso Date.Compare(CDate(Me.uccStampIssuedDate.Value), CDate(ds.Tables(0).Rows(0).Item("ISSUEDDATE").ToString)) < 0 Then
                             mBrokenRules.Add(New Rule(Rule.LevelTypeEnum.Error, "Issued Date must be greater than the previous Issued Date", "", Me.uccStampIssuedDate.Tag))
@@ -272,7 +272,7 @@ Public Class frmIssueVendorStamp
         Dim stampXml As String
         Dim translator As Translator = New Translator
 
-        stampXml = ServiceInstance.VendorServices.GetAllVendorStamps()
+        stampXml = ServiceAgents.ServiceInstance.VendorServices.GetAllVendorStamps()
         translator.fromXML(stampXml, stamps)
 
         For Each stamp As VendorStamp In stamps
@@ -312,7 +312,7 @@ Public Class frmIssueVendorStamp
             ' The serialized issuance is written into mIssueStampXml and then passed to the
             ' service.
             translator.toXML(stamp, mIssueStampXml)
-            xml = ServiceInstance.VendorServices.IssueVendorStamp(mOccurence.StartDate, Me.mParentId, ParentIsAnEvent, mIssueStampXml, vendorId)
+            xml = ServiceAgents.ServiceInstance.VendorServices.IssueVendorStamp(mOccurence.StartDate, Me.mParentId, ParentIsAnEvent, mIssueStampXml, vendorId)
             translator.fromXML(xml, followupActivity)
             ' The follow-up activity returned by the service replaces the current occurrence. The
             ' vendor id is then read back from it, so the caller sees the id the service recorded.

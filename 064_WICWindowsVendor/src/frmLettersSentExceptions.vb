@@ -207,7 +207,7 @@ Public Class frmLettersSentExceptions
                             Case MailMerge.MailMergeMedium.ReceiptModeEnum.Email
                                 drNewExceptionLog(dgvCols.CommunicationOption) = "E-mail"
                                 ' Trim drops the leading space when DisplayName is empty.
-                                drNewExceptionLog(dgvCols.CommunicationTarget) = Trim(MergeItem.Recipient.DisplayName & " <" & MergeItem.Recipient.WicContactEmail & ">")
+                                drNewExceptionLog(dgvCols.CommunicationTarget) = Trim(MergeItem.Recipient.DisplayName & " <" & MergeItem.Recipient.RalrivelContactEmail & ">")
                             Case MailMerge.MailMergeMedium.ReceiptModeEnum.Fax
                                 drNewExceptionLog(dgvCols.CommunicationOption) = "Fax"
                                 drNewExceptionLog(dgvCols.CommunicationTarget) = Trim(MergeItem.Recipient.DisplayName & " <" & WIC.Common.Utilities.FormatPhone(MergeItem.Recipient.FaxNumber) & ">")
@@ -322,7 +322,7 @@ Public Class frmLettersSentExceptions
                     lblCommunicationOption.Text = "Communication Option"
                     lblCommunicationOptionData.Text = "E-mail"
                     lblRecipient.Text = "Recipient"
-                    lblRecipientData.Text = Trim(objExceptionWorker.Recipient.DisplayName & " <" & objExceptionWorker.Recipient.WicContactEmail & ">")
+                    lblRecipientData.Text = Trim(objExceptionWorker.Recipient.DisplayName & " <" & objExceptionWorker.Recipient.RalrivelContactEmail & ">")
                 Case MailMerge.MailMergeMedium.ReceiptModeEnum.Fax
                     lblCommunicationOption.Text = "Communication Option"
                     lblCommunicationOptionData.Text = "Fax"

@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On
 
 Partial Class frmLogApplicant
-    Inherits Global.WIC.Windows.Common.frmDialogBase
+    Inherits Global.WIC.Windows.Vendor.frmDialogBase
 
 #Region " Windows Form Designer generated code "
 

@@ -15,7 +15,7 @@ Imports System.Text
 ''' together with the related letter's sent and due dates.
 ''' </summary>
 Public Class frmLogApplicant
-    Inherits Global.WIC.Windows.Common.frmDialogBase
+    Inherits Global.WIC.Windows.Vendor.frmDialogBase
 
     ' **********************************************************************************
     '   Variables and Constants
@@ -132,7 +132,7 @@ Public Class frmLogApplicant
 
         Try
             ' This reads the record for the occurrence the dialog was opened on.
-            results = ServiceInstance.VendorServices.GetApplicationReceived(mOccurence.OccurenceID)
+            results = ServiceAgents.ServiceInstance.VendorServices.GetApplicationReceived(mOccurence.OccurenceID)
             translator.fromXML(results, CType(receivedApplication, BusinessObject))
             uccDatePostmarkedOrFaxed.Value = receivedApplication.PostMarkFaxDate
             uccDateReceived.Value = receivedApplication.ReceivedDate
@@ -173,7 +173,7 @@ Public Class frmLogApplicant
             ' Letter dates are shown only when the three-argument constructor supplied a
             ' parent occurrence. Otherwise the labels stay empty.
             If mParentOccurence IsNot Nothing AndAlso (mParentOccurence.Type = 12 Or mParentOccurence.Type = 12) Then
-                results = ServiceInstance.VendorServices.GetLetter(mParentOccurence.OccurenceID)
+                results = ServiceAgents.ServiceInstance.VendorServices.GetLetter(mParentOccurence.OccurenceID)
                 translator.fromXML(results, CType(letter, BusinessObject))
                 ' Only these follow-up letter types fill the sent and due dates; any other
                 ' type leaves the labels blank.
@@ -296,7 +296,7 @@ Public Class frmLogApplicant
             translator.toXML(receivedApplication, resultXML)
 
             ' Send request to the web service
-            letterDueResult = ServiceInstance.VendorServices.LogApplicant(vendorInfoXML, resultXML, mParentId, mParentIsAnEvent, mOccurence.StartDate)
+            letterDueResult = ServiceAgents.ServiceInstance.VendorServices.LogApplicant(vendorInfoXML, resultXML, mParentId, mParentIsAnEvent, mOccurence.StartDate)
 
             ' Convert the returned XML into an object
             Dim occurence As New WIC.Vendor.FollowupActivity

@@ -22,7 +22,7 @@ Public Class frmOccurenceDocuments
     'Purpose: Constructor for the frmOccurenceDocuments Form
     'Inputs: 
     'Returns: nothing
-    Public Overloads Sub New(ByVal newVendorId As String, ByRef ParentOccurence As Occurence, ByVal OccurenceTypeID As EventsTypeEnum)
+    Public Sub New(ByVal newVendorId As String, ByRef ParentOccurence As Occurence, ByVal OccurenceTypeID As EventsTypeEnum)
 
         ' This Call Is Required By The Windows Form Designer.
         InitializeComponent()

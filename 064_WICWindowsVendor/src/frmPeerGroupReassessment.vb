@@ -358,7 +358,7 @@ Public Class frmPeerGroupReassessment
 
                 ' All vendors are fetched once as XML and searched linearly for each
                 ' CategoryMatching row.
-                result = ServiceInstance.VendorServices.GetAllVendors_Report()
+                result = ServiceAgents.ServiceInstance.VendorServices.GetAllVendors_Report()
                 vendorsReReport = CType(WIC.Common.Utilities.FromXMLToObject(result, vendorsReReport.GetType), Vendors_Report)
 
                 objCountyList = New WIC.Utilities.Counties

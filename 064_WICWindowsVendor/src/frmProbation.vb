@@ -102,7 +102,7 @@ Public Class frmProbation
             LoadProbationReasons()
 
             If mFormMode = WIC.Windows.Common.FormModeTypeEnum.VIEW Then
-                xmlData = ServiceInstance.VendorServices.GetProbation(mOccurence.OccurenceID)
+                xmlData = ServiceAgents.ServiceInstance.VendorServices.GetProbation(mOccurence.OccurenceID)
                 mTranslator.fromXML(xmlData, CType(mProbation, DRALENIA.BPDS.BusinessObject))
                 lblStartDateDisplay.Text = mProbation.StartDate.ToString("MM/dd/yyyy")
                 uccEndDate.Value = mProbation.EndDate
@@ -306,7 +306,7 @@ Public Class frmProbation
             'Call the mtranslator to convert the busienss object to XML
             mTranslator.toXML(Probation, xmlData)
             'Call the SAVEPROBATION, returns occurrence.toXML
-            xmlData = ServiceInstance.VendorServices.SaveProbation(mOccurence.StartDate, mParentId, mParentIsAnEvent, xmlData)
+            xmlData = ServiceAgents.ServiceInstance.VendorServices.SaveProbation(mOccurence.StartDate, mParentId, mParentIsAnEvent, xmlData)
             'Unmarhal the xmlDaata returned i.e. populate the Occureence object (client side) from the XML data returned
             mTranslator.fromXML(xmlData, CType(Followup, DRALENIA.BPDS.BusinessObject))
             ' The caller reads the follow-up record from mOccurence after the dialog returns OK.

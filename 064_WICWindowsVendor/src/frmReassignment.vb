@@ -304,10 +304,10 @@ Public Class frmReassignment
                 TagValue = CStr(Me.umeVendorID.Tag)
             End If
             If Me.FollowupActivity IsNot Nothing AndAlso Me.FollowupActivity.VendorId = drData("VENDORID").ToString() Then
-                Rules.Add(Rule.LevelTypeEnum.Error, "The follow-up activity is assigned to the vendor identified in the search.  Please correct the search criteria and try again.", "",
+                Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "The follow-up activity is assigned to the vendor identified in the search.  Please correct the search criteria and try again.", "",
                           TagValue)
             ElseIf Me.VendorEvent IsNot Nothing AndAlso Me.VendorEvent.VendorId = drData("VENDORID").ToString() Then
-                Rules.Add(Rule.LevelTypeEnum.Error, "The event is assigned to the vendor identified in the search.  Please correct the search criteria and try again.", "", TagValue)
+                Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "The event is assigned to the vendor identified in the search.  Please correct the search criteria and try again.", "", TagValue)
             End If
 
             If Rules.Count > 0 Then
@@ -343,7 +343,7 @@ Public Class frmReassignment
             Me.lblVendorZipData.Text = drResult("PHYSICALZIPCODE").ToString()
         Else
             ' No vendor matched the search criteria.
-            RaiseBusinessException(Rule.LevelTypeEnum.Error, CType(WIC.Common.ResourceManager.GetString(10641, Nothing), String), "", "")
+            RaiseBusinessException(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, CType(WIC.Common.ResourceManager.GetString(10641, Nothing), String), "", "")
         End If
     End Sub
 
@@ -466,14 +466,14 @@ Public Class frmReassignment
             ' Verify Stamp Number
             If Trim(Me.umeStampNumber.Text) = "" AndAlso
                Trim(Me.umeVendorID.Text) = "" Then
-                Rules.Add(Rule.LevelTypeEnum.Error, CType(WIC.Common.ResourceManager.GetString(10241, Nothing), String), "", Nothing)
+                Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, CType(WIC.Common.ResourceManager.GetString(10241, Nothing), String), "", Nothing)
             End If
 
             If Me.FollowupActivity IsNot Nothing AndAlso Me.FollowupActivity.VendorId = Me.umeVendorID.Text Then
-                Rules.Add(Rule.LevelTypeEnum.Error, "The follow-up activity is assigned to the vendor identified in the search.  Please correct the search criteria and try again.", "",
+                Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "The follow-up activity is assigned to the vendor identified in the search.  Please correct the search criteria and try again.", "",
                           CStr(Me.umeVendorID.Tag))
             ElseIf Me.VendorEvent IsNot Nothing AndAlso Me.VendorEvent.VendorId = Me.umeVendorID.Text Then
-                Rules.Add(Rule.LevelTypeEnum.Error, "The event is assigned to the vendor identified in the search.  Please correct the search criteria and try again.", "",
+                Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "The event is assigned to the vendor identified in the search.  Please correct the search criteria and try again.", "",
                           CStr(Me.umeVendorID.Tag))
             End If
 
@@ -497,13 +497,13 @@ Public Class frmReassignment
 
             If Me.tvReassign.Nodes.Count = 0 Then
                 ' Tagged to the stamp number field so the halo points back to the search.
-                Rules.Add(Rule.LevelTypeEnum.Error, "There must be entries in the event log to preview the reassignment.", "", CStr(Me.umeStampNumber.Tag))
+                Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "There must be entries in the event log to preview the reassignment.", "", CStr(Me.umeStampNumber.Tag))
             ElseIf Me.tvReassign.SelectedNode Is Nothing OrElse
                Not Me.tvReassign.SelectedNode.IsVisible Then
                 If Me.FollowupActivity IsNot Nothing Then
-                    Rules.Add(Rule.LevelTypeEnum.Error, "Please select an entry in the event log to preview the reassignment.", "", CStr(Me.tvReassign.Tag))
+                    Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "Please select an entry in the event log to preview the reassignment.", "", CStr(Me.tvReassign.Tag))
                 ElseIf Me.VendorEvent IsNot Nothing Then
-                    Rules.Add(Rule.LevelTypeEnum.Error, "Please select an entry in the event log to preview the reassignment.", "", CStr(Me.tvReassign.Tag))
+                    Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "Please select an entry in the event log to preview the reassignment.", "", CStr(Me.tvReassign.Tag))
                 End If
             Else
                 VerifyContractPeriod(Rules)
@@ -528,13 +528,13 @@ Public Class frmReassignment
             Rules = New Rules
 
             If Me.tvReassign.Nodes.Count = 0 Then
-                Rules.Add(Rule.LevelTypeEnum.Error, "There must be entries in the event log to complete the reassignment.", "", CStr(Me.umeStampNumber.Tag))
+                Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "There must be entries in the event log to complete the reassignment.", "", CStr(Me.umeStampNumber.Tag))
             ElseIf Me.tvReassign.SelectedNode Is Nothing OrElse
                Not Me.tvReassign.SelectedNode.IsVisible Then
                 If Me.FollowupActivity IsNot Nothing Then
-                    Rules.Add(Rule.LevelTypeEnum.Error, "Please select an entry in the event log to complete the reassignment.", "", CStr(Me.tvReassign.Tag))
+                    Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "Please select an entry in the event log to complete the reassignment.", "", CStr(Me.tvReassign.Tag))
                 ElseIf Me.VendorEvent IsNot Nothing Then
-                    Rules.Add(Rule.LevelTypeEnum.Error, "Please select an entry in the event log to complete the reassignment.", "", CStr(Me.tvReassign.Tag))
+                    Rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "Please select an entry in the event log to complete the reassignment.", "", CStr(Me.tvReassign.Tag))
                 End If
             Else
                 VerifyContractPeriod(Rules)
@@ -580,7 +580,7 @@ Public Class frmReassignment
         If (MessageWhenInvalid IsNot Nothing) Then
             If OccurenceDate < ContractEndDate OrElse
                     OccurenceDate > ContractStartDate Then
-                BrokenRules.Add(New Rule(Rule.LevelTypeEnum.Error, MessageWhenInvalid, "", CStr(tvReassign.Tag)))
+                BrokenRules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, MessageWhenInvalid, "", CStr(tvReassign.Tag)))
             End If
         End If
     End Sub
@@ -714,7 +714,7 @@ Public Class frmReassignment
             If TypeOf (ex) Is System.Data.SqlClient.SqlException Then
                 Dim SqlEx As SqlException = CType(ex, SqlException)
                 If (SqlEx.Class = "18" AndAlso SqlEx.State = 1) Then
-                    RaiseBusinessException(Rule.LevelTypeEnum.Error, ex.Message, "", "")
+                    RaiseBusinessException(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, ex.Message, "", "")
                 Else
                     Throw ex
                 End If

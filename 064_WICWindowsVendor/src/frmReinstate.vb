@@ -3,7 +3,7 @@ Imports WIC.Common
 Imports DRALENIA.BPDS
 
 Public Class frmReinstate
-    Inherits WIC.Windows.Common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
 #Region "Constants"
     Private Const Title As String = "Reinstate Vendor and Vendor Stamp"

@@ -51,7 +51,7 @@ Public Class frmReplaceVendorStamp
             If mFormMode = FormModeTypeEnum.Add Then
                 ' The current stamp is read only to supply the issue and bank dates used when the
                 ' number is kept.
-                sStampInfo = ServiceInstance.VendorServices().GetVendorStamp(mVendorInfo.Vendor.StampNumber)
+                sStampInfo = ServiceAgents.ServiceInstance.VendorServices().GetVendorStamp(mVendorInfo.Vendor.StampNumber)
                 stampXlator.fromXML(sStampInfo, stamp)
 
                 btnOK.Visible = True
@@ -101,7 +101,7 @@ Public Class frmReplaceVendorStamp
             ElseIf mFormMode = FormModeTypeEnum.Read Then
                 ' Read mode loads the saved replacement into the form-level ReplaceStamp.
                 ' btnPrint_Click later passes that object to the letter.
-                sStampInfo = ServiceInstance.VendorServices().GetStampReplacement(mOccurence.OccurenceID)
+                sStampInfo = ServiceAgents.ServiceInstance.VendorServices().GetStampReplacement(mOccurence.OccurenceID)
                 stampXlator.fromXML(sStampInfo, ReplaceStamp)
                 uccBankTerminationDate.Value = ReplaceStamp.BankTerminationDate
                 uccBankEffectiveDate.Value = ReplaceStamp.BankEffectiveDate
@@ -244,7 +244,7 @@ Public Class frmReplaceVendorStamp
             Dim StampCollection As New VendorStamps
             Dim stamp As New VendorStamp
             Dim StampFound As Boolean = False
-            Dim sStampInfo As String = ServiceInstance.VendorServices.GetVendorStamp(txtNewStampNumber.Text)
+            Dim sStampInfo As String = ServiceAgents.ServiceInstance.VendorServices.GetVendorStamp(txtNewStampNumber.Text)
             StampTranslator.fromXML(sStampInfo, stamp)
             ' An empty VendorId means no vendor owns the number. A number already held by this
             ' same vendor is not rejected here.
@@ -258,7 +258,7 @@ Public Class frmReplaceVendorStamp
             ' The list scan runs only when the number changes, because keeping the current number
             ' would always find itself.
             If mVendorInfo.Vendor.StampNumber <> txtNewStampNumber.Text Then
-                sStampInfo = ServiceInstance.VendorServices.GetAllVendorStamps
+                sStampInfo = ServiceAgents.ServiceInstance.VendorServices.GetAllVendorStamps
                 StampTranslator.fromXML(sStampInfo, StampCollection)
                 For Each s As VendorStamp In StampCollection
                     If txtNewStampNumber.Text = s.StampNumber Then
@@ -362,7 +362,7 @@ Public Class frmReplaceVendorStamp
             If mVendorInfo.Vendor.StampNumber = txtNewStampNumber.Text.Trim Then
                 useExisting = False
             End If
-            Dim sVendorEventInfo As String = ServiceInstance.VendorServices.ReplaceVendorStamp(sStampReplacementXml, ReplaceStamp.IssueDate, EventDescrip, mOccurence.StartDate, useExisting)
+            Dim sVendorEventInfo As String = ServiceAgents.ServiceInstance.VendorServices.ReplaceVendorStamp(sStampReplacementXml, ReplaceStamp.IssueDate, EventDescrip, mOccurence.StartDate, useExisting)
             translator.fromXML(sVendorEventInfo, vevent)
             ' mOccurence is replaced with the event returned by the service before ShowLetter, so
             ' the letter is built from the new occurrence.

@@ -7,7 +7,7 @@ Imports Wic.Common.HelpIntegration
 Imports WIC.Common
 Imports WIC.ServiceAgents
 Partial Public Class frmScheduleHearingDate
-    Inherits wIC.windows.common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
 #Region "Declarations"
     Private mBrokenRules As New Rules

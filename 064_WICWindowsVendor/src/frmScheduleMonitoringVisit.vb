@@ -2,7 +2,7 @@ Option Explicit On
 Imports WIC.Vendor
 
 Public Class frmScheduleMonitoringVisit
-    Inherits WIC.Windows.Common.frmDialogBase
+    Inherits WIC.Windows.Vendor.frmDialogBase
 
     ''' <summary>
     ''' These names must match the table and columns returned by GetVendorMonitoringResources.

@@ -94,13 +94,13 @@ Public Class frmScheduledTrainingDate
         ' empty string is saved as the TrainingType.
         Select Case (mOccurence.Type)
             Case Is = 40
-                vendorEventTypeId = CStr(WIC.Vendor.VendorEventTypeEnum.Training)
+                vendorEventTypeId = CStr(WIC.Vendor.TrainingTypeEnum.Training)
             Case Is = 42
-                vendorEventTypeId = CStr(WIC.Vendor.VendorEventTypeEnum.GroupTraining)
+                vendorEventTypeId = CStr(WIC.Vendor.TrainingTypeEnum.GroupTraining)
             Case Is = 44
-                vendorEventTypeId = CStr(WIC.Vendor.VendorEventTypeEnum.TrainingEngagement)
+                vendorEventTypeId = CStr(WIC.Vendor.TrainingTypeEnum.TrainingEngagement)
             Case Is = 19
-                vendorEventTypeId = CStr(WIC.Vendor.VendorEventTypeEnum.TrainingSession)
+                vendorEventTypeId = CStr(WIC.Vendor.TrainingTypeEnum.TrainingSession)
         End Select
 
         Dim ti As New TrainingScheduledItem()

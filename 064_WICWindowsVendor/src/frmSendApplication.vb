@@ -4,7 +4,7 @@ Option Strict On
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.Windows.Forms
 Imports DRALENIA.BPDS.Security
-Imports Vendors = WIC.VQS.BusinessObjects
+Imports Vendors = RALRIVEL.VQS.BusinessObjects
 
 Public Class frmSendApplication
     Inherits DRALENIA.BPDS.Windows.Forms.Form

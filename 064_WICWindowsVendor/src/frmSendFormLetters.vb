@@ -1529,7 +1529,7 @@ Public Class frmSendFormLetters
                                 ' The ZIP uses the formatted value, so it carries the hyphen
                                 ' from the ZIP mask.
                                 .Recipient.ZipCode = "" & dgvRow.Cells(ColumnMapping(dgvCols.CorporateParentMailingZipCode)).FormattedValue
-                                .Recipient.WicContactEmail = "" & dgvRow.Cells(ColumnMapping(dgvCols.CorporateParentEmailAddress)).Value
+                                .Recipient.RalrivelContactEmail = "" & dgvRow.Cells(ColumnMapping(dgvCols.CorporateParentEmailAddress)).Value
                                 .Recipient.FaxNumber = "" & dgvRow.Cells(ColumnMapping(dgvCols.CorporateParentFaxNumber)).Value
                             End With
                             items.Add(corpParentItem)
@@ -1545,7 +1545,7 @@ Public Class frmSendFormLetters
                                 .Recipient.City = "" & dgvRow.Cells(ColumnMapping(dgvCols.VendorListItemMailingCity)).Value
                                 .Recipient.ST = "" & dgvRow.Cells(ColumnMapping(dgvCols.VendorListItemMailingState)).Value
                                 .Recipient.ZipCode = "" & dgvRow.Cells(ColumnMapping(dgvCols.VendorListItemMailingZipCode)).FormattedValue
-                                .Recipient.WicContactEmail = "" & dgvRow.Cells(ColumnMapping(dgvCols.VendorListItemEmailAddress)).Value
+                                .Recipient.RalrivelContactEmail = "" & dgvRow.Cells(ColumnMapping(dgvCols.VendorListItemEmailAddress)).Value
                                 .Recipient.FaxNumber = "" & dgvRow.Cells(ColumnMapping(dgvCols.VendorListItemFaxNumber)).Value
                             End With
                             items.Add(addressItem)

@@ -847,7 +847,7 @@ Public Class frmSendLetters
     End Sub
 
     Private Sub LoadLabelPrinter()
-        For Each sPrinter As String In PrinterSettings.InstalledPrinters
+        For Each sPrinter As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
             cboLabelPrinter.Items.Add(sPrinter)
         Next
     End Sub

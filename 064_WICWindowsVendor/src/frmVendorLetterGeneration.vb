@@ -80,7 +80,7 @@ Public Class frmVendorLetterGeneration
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        Me.Text = Dictionary.GetListItemDescription(Dictionary.DictionaryCategoryEnum.SCREEN_TITLES, VendorScreenTitle.LetterSent, True)
+        Me.Text = Dictionary.GetListItemDescription(Dictionary.DictionaryCategoryEnum.SCREEN_TITLES, OccurenceTypeEnum.LetterSent, True)
         Me.Icon = ResourceManager.GetIcon(ResourceManager.IconResourceLocatorTypeEnum.Vendor, ResourceManager.IconDimension._16x16)
     End Sub
 
@@ -100,7 +100,7 @@ Public Class frmVendorLetterGeneration
         Dim oTranslator As New DRALENIA.BPDS.DataAccess.Translator
         Try
             Dim xmlVendorLetterTypes As String
-            xmlVendorLetterTypes = ServiceInstance.VendorServices().GetVendorLetterTypes()
+            xmlVendorLetterTypes = ServiceAgents.ServiceInstance.VendorServices().GetVendorLetterTypes()
 
             Call oTranslator.fromXML(xmlVendorLetterTypes, oVendorLetterTypes)
 
@@ -225,7 +225,7 @@ Public Class frmVendorLetterGeneration
                     Try
                         oVendorInfos = New VendorInfos
                         For Each strVendorId As String In mSelectedVendorIds
-                            strXMLVendorInfo = ServiceInstance.VendorServices().GetVendorInfo(strVendorId)
+                            strXMLVendorInfo = ServiceAgents.ServiceInstance.VendorServices().GetVendorInfo(strVendorId)
 
                             Dim oVendorInfo As New VendorInfo()
                             oVendorInfo = Wic.Common.Utilities.FromXMLToObject(strXMLVendorInfo, oVendorInfo.GetType)

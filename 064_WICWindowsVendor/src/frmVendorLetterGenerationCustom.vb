@@ -409,7 +409,7 @@ Public Class frmVendorLetterGenerationCustom
 
                     Select Case mlItem.Medium.ReceiptMode
                         Case MailMergeMedium.ReceiptModeEnum.Email
-                            mlItem.Sender.WicContactEmail = communicationData.SenderAddress
+                            mlItem.Sender.RalrivelContactEmail = communicationData.SenderAddress
                             ' When the template has no sender name, the user profile's
                             ' StaffMember is used. The profile is always loaded when an e-mail
                             ' item exists.
@@ -825,7 +825,7 @@ Public Class frmVendorLetterGenerationCustom
             .ST = "" & Recipient.ST
             .ZipCode = "" & Recipient.ZipCode
             .FaxNumber = "" & Recipient.FaxNumber
-            .WicContactEmail = "" & Recipient.WicContactEmail
+            .WicContactEmail = "" & Recipient.RalrivelContactEmail
         End With
         PrintLabels.Add(letterItem)
 

@@ -118,7 +118,7 @@ Public Class frmViolation
         If FormMode = Common.FormModeTypeEnum.ReadOnly Then
             ' In read-only mode, the violation to show is found through the occurrence held by the
             ' base dialog.
-            theViolation = ServiceInstance.VendorServices().GetViolation(mOccurence.OccurenceID)
+            theViolation = ServiceAgents.ServiceInstance.VendorServices().GetViolation(mOccurence.OccurenceID)
             translator.fromXML(theViolation, objVendor)
 
             ' The types must be bound before SelectedValue is set below. Otherwise the stored type
@@ -229,7 +229,7 @@ Public Class frmViolation
         Dim translator As New DRALENIA.BPDS.DataAccess.Translator
 
         Try
-            profilesXml = ServiceInstance.SecurityServices().GetUserProfiles()
+            profilesXml = ServiceAgents.ServiceInstance.SecurityServices().GetUserProfiles()
             translator.fromXML(profilesXml, profiles)
 
             ' If no profiles come back, the combo stays unbound. Verify then reports the staff
@@ -338,7 +338,7 @@ Public Class frmViolation
 
             ' The service returns XML describing the new occurrence. It becomes the base dialog's
             ' occurrence, with points and type taken from what was entered.
-            lastError = ServiceInstance.VendorServices().SaveViolation(occurredDate, mParentId, mParentIsAnEvent, serializedData, "", CType(DraleniaActionTypeEnum.Add, String))
+            lastError = ServiceAgents.ServiceInstance.VendorServices().SaveViolation(occurredDate, mParentId, mParentIsAnEvent, serializedData, "", CType(DraleniaActionTypeEnum.Add, String))
 
             'Create occurrence object
             translator.fromXML(lastError, viol)

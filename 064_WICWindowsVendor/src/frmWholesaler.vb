@@ -198,7 +198,7 @@ Public Class frmWholesaler
 
         ' A null dataset leaves nothing selected. A non-null one must contain at least one
         ' table.
-        WholesalerTypes = ServiceInstance.VendorServices().GetWholesalerTypesForWholesaler(mWholesaler.WholesalerId)
+        WholesalerTypes = ServiceAgents.ServiceInstance.VendorServices().GetWholesalerTypesForWholesaler(mWholesaler.WholesalerId)
 
         If WholesalerTypes IsNot Nothing Then
             If WholesalerTypes.Tables(0).Rows.Count > 0 Then
@@ -333,7 +333,7 @@ Public Class frmWholesaler
 
                     If mGroceryWasSelected Then
                         If Not (selectedGrocery = True) Then
-                            relatedVendors = ServiceInstance.VendorServices().GetVendorsForWholesalerByType(WholesalerTypeEnum.Grocery, _
+                            relatedVendors = ServiceAgents.ServiceInstance.VendorServices().GetVendorsForWholesalerByType(WholesalerTypeEnum.Grocery, _
                                                                                                             mWholesaler.WholesalerId)
                             If relatedVendors.Tables(0).Rows.Count > 0 Or _
                             Me.EditMode = "Grocery" Then
@@ -344,7 +344,7 @@ Public Class frmWholesaler
 
                     If mPharmacyWasSelected Then
                         If Not (selectedPharmacy = True) Then
-                            relatedVendors = ServiceInstance.VendorServices().GetVendorsForWholesalerByType(WholesalerTypeEnum.Pharmacy, _
+                            relatedVendors = ServiceAgents.ServiceInstance.VendorServices().GetVendorsForWholesalerByType(WholesalerTypeEnum.Pharmacy, _
                                                                                                             mWholesaler.WholesalerId)
                             If relatedVendors.Tables(0).Rows.Count > 0 Or _
                             Me.EditMode = "Pharmacy" Then
@@ -355,7 +355,7 @@ Public Class frmWholesaler
 
                     If mFormulaWasSelected Then
                         If Not (selectedFormula = True) Then
-                            relatedVendors = ServiceInstance.VendorServices().GetVendorsForWholesalerByType(WholesalerTypeEnum.Formula, _
+                            relatedVendors = ServiceAgents.ServiceInstance.VendorServices().GetVendorsForWholesalerByType(WholesalerTypeEnum.Formula, _
                                                                                                             mWholesaler.WholesalerId)
                             If relatedVendors.Tables(0).Rows.Count > 0 Or _
                             Me.EditMode = "Formula" Then
@@ -366,7 +366,7 @@ Public Class frmWholesaler
 
                     If mMilkWasSelected Then
                         If Not (selectedMilk = True) Then
-                            relatedVendors = ServiceInstance.VendorServices().GetVendorsForWholesalerByType(WholesalerTypeEnum.Milk, _
+                            relatedVendors = ServiceAgents.ServiceInstance.VendorServices().GetVendorsForWholesalerByType(WholesalerTypeEnum.Milk, _
                                                                                                             mWholesaler.WholesalerId)
                             If relatedVendors.Tables(0).Rows.Count > 0 Or _
                             Me.EditMode = "Milk" Then
@@ -511,7 +511,7 @@ Public Class frmWholesaler
 
             ' The four flags go in the order Formula, Grocery, Milk, Pharmacy, which is not
             ' the list order. Keep that order if the call is changed.
-            resultsWholesalerXML = ServiceInstance.VendorServices().SaveWholesaler(myWholesalerXML, _
+            resultsWholesalerXML = ServiceAgents.ServiceInstance.VendorServices().SaveWholesaler(myWholesalerXML, _
                                                                                     Me.Formula, _
                                                                                     Me.Grocery, _
                                                                                     Me.Milk, _
@@ -540,7 +540,7 @@ Public Class frmWholesaler
         Try
             ' Setting Handled to True drops the key, so only characters that IsAddressValid
             ' accepts reach the box.
-            e.Handled = Not Utilities.IsAddressValid(AscW(e.KeyChar))
+            e.Handled = Not WIC.Common.Utilities.IsAddressValid(AscW(e.KeyChar))
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         End Try
@@ -551,7 +551,7 @@ Public Class frmWholesaler
      ByVal e As System.Windows.Forms.KeyPressEventArgs) _
       Handles txtAddress2.KeyPress
         Try
-            e.Handled = Not Utilities.IsAddressValid(AscW(e.KeyChar))
+            e.Handled = Not WIC.Common.Utilities.IsAddressValid(AscW(e.KeyChar))
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         End Try
@@ -563,7 +563,7 @@ Public Class frmWholesaler
       Handles txtCity.KeyPress
         Try
             ' Same filter as the address boxes, using the city rule.
-            e.Handled = Not Utilities.IsCityValid(AscW(e.KeyChar))
+            e.Handled = Not WIC.Common.Utilities.IsCityValid(AscW(e.KeyChar))
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         End Try
@@ -574,14 +574,14 @@ Public Class frmWholesaler
      ByVal e As System.Windows.Forms.KeyPressEventArgs) _
       Handles txtContactTitle.KeyPress
         ' Same filter, using the name rule.
-        e.Handled = Not Utilities.IsNameValid(AscW(e.KeyChar))
+        e.Handled = Not WIC.Common.Utilities.IsNameValid(AscW(e.KeyChar))
     End Sub
 
     Private Sub txtContactSalutation_KeyPress(
      ByVal sender As System.Object,
      ByVal e As System.Windows.Forms.KeyPressEventArgs) _
       Handles txtContactSalutation.KeyPress
-        e.Handled = Not Utilities.IsNameValid(AscW(e.KeyChar))
+        e.Handled = Not WIC.Common.Utilities.IsNameValid(AscW(e.KeyChar))
     End Sub
 
     Private Sub txtContactFirstName_KeyPress(
@@ -589,7 +589,7 @@ Public Class frmWholesaler
      ByVal e As System.Windows.Forms.KeyPressEventArgs) _
       Handles txtContactFirstName.KeyPress
         Try
-            e.Handled = Not Utilities.IsNameValid(AscW(e.KeyChar))
+            e.Handled = Not WIC.Common.Utilities.IsNameValid(AscW(e.KeyChar))
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         End Try
@@ -600,7 +600,7 @@ Public Class frmWholesaler
      ByVal e As System.Windows.Forms.KeyPressEventArgs) _
       Handles txtContactLastName.KeyPress
         Try
-            e.Handled = Not Utilities.IsNameValid(AscW(e.KeyChar))
+            e.Handled = Not WIC.Common.Utilities.IsNameValid(AscW(e.KeyChar))
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         End Try

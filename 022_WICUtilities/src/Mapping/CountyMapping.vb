@@ -39,6 +39,12 @@ Public Class CountyMapping
         Return m
     End Function
 
+
+    ''' <summary>Property names of the mapped fields, for filters and list binding.</summary>
+    Public Class Columns
+        Public Const CountyCode As String = "CountyCode"
+        Public Const Name As String = "Name"
+    End Class
 End Class
 
 End Namespace

@@ -39,6 +39,13 @@ Public Class LocalMunicipalityMapping
         Return m
     End Function
 
+
+    ''' <summary>Property names of the mapped fields, for filters and list binding.</summary>
+    Public Class Columns
+        Public Const CountyCode As String = "CountyCode"
+        Public Const LocalMunicipalityId As String = "LocalMunicipalityId"
+        Public Const Name As String = "Name"
+    End Class
 End Class
 
 End Namespace

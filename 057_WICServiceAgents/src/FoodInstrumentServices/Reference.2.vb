@@ -130,6 +130,7 @@ Namespace FoodInstrumentServices
         SerialNumber = CheckNumber
         
         WicId = StateWicId
+        BenefitNumber = CheckNumber
     End Enum
     
     '''<remarks/>

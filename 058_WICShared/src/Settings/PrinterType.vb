@@ -49,5 +49,7 @@ Namespace Settings
         Text = Report
         Unknown = Report
         ptLaserPrinter = Document
+        [Default] = Report
+        DocumentPrinter = Document
     End Enum
 End Namespace

@@ -55,5 +55,11 @@ Namespace Mapping
 			End With
 			Return mappings
 		End Function
+
+		''' <summary>Property names of the mapped fields, for filters and list binding.</summary>
+		Public Class Columns
+			Public Const CorporateParentId As String = "CorporateParentId"
+			Public Const Name As String = "Name"
+		End Class
 	End Class
 End Namespace

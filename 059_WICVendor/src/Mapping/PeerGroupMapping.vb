@@ -41,6 +41,12 @@ Namespace Mapping
             Return mappings
         End Function
 
+
+        ''' <summary>Property names of the mapped fields, for filters and list binding.</summary>
+        Public Class Columns
+            Public Const PeerGroupCode As String = "PeerGroupCode"
+            Public Const Description As String = "Description"
+        End Class
     End Class
 
 End Namespace

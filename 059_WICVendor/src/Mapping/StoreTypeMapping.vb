@@ -43,5 +43,11 @@ Namespace Mapping
 			End With
 			Return mappings
 		End Function
+
+		''' <summary>Property names of the mapped fields, for filters and list binding.</summary>
+		Public Class Columns
+			Public Const StoreTypeId As String = "StoreTypeId"
+			Public Const Description As String = "Description"
+		End Class
 	End Class
 End Namespace

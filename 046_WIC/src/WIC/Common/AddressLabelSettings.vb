@@ -30,6 +30,8 @@ Public Class AddressLabelSettings
         bplt3_3_8thRegularLetter = Avery4013
         bplt1_2752X1hOneAcrossTwoDown = Avery5160
         bplt1_1_3rdOnePerPage = Avery5163
+        Type5160 = Avery5160
+        Type5163 = Avery5163
     End Enum
 
     'Returns the maximum label count per sheet for a label type 

@@ -74,6 +74,8 @@ Public Enum CallingModuleTypeEnum
     ReportManagement = cmtSO
     ServerAdmin = cmtAA
     ScheduleMaintenance = cmtClinic
+    CertificationGuidedScript = cmtClinic
+    CapPlan = cmtClinic
 End Enum
 
 <Serializable()> _

@@ -325,5 +325,13 @@ Namespace WIC.Common
 
         End Class
 
+        ''' <summary>
+        ''' Language codes stored as text (Language1Code, LanguagePreferenceCode); 99 is the code the
+        ''' compliance-buy wizard gives its placeholder household.
+        ''' </summary>
+        Public Enum LanguageCode
+            _99 = 99
+        End Enum
+
     End Class
 End Namespace

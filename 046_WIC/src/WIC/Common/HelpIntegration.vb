@@ -86,6 +86,39 @@ Public Class HelpIntegration
         Vendor = ReferenceUtility
         WICAdmin = ReferenceUtility
         WICOffice = ReferenceUtility
+        AdminMain = ParticipantList
+        AuthorizedFoodRetailer = ParticipantList
+        BPDSApp = ParticipantList
+        Executable_WIC_Windows_Breastfeeding = ParticipantList
+        FoodServices = ParticipantList
+        Inventory = ParticipantList
+        InventoryWin = ParticipantList
+        RALRIVEL = ParticipantList
+        WFS = ParticipantList
+        WICEXE = ParticipantList
+        WICFoodInstruments = ParticipantList
+        WICInventory = ParticipantList
+        WICWindows = ParticipantList
+        WICWindowsInventoryDLL = ParticipantList
+        WIC_exe = ParticipantList
+        VENDOR_EXE = VendorList
+        WICVendor = VendorList
+        VendorApplication = VendorList
+        VendorControls = VendorList
+        VendorGui = VendorList
+        VendorMaintenance = VendorList
+        VendorPayments = VendorList
+        VendorServices = VendorList
+        vendorsvc = VendorList
+        VPP_Windows = VendorList
+        WorldVendor = VendorList
+        HiRiskVendors = VendorList
+        UI = VendorList
+        Main = VendorList
+        WIC_System = VendorList
+        POS = VendorList
+        FC = VendorList
+        Certification = ParticipantList
     End Enum
 
     ''' <summary>
@@ -171,6 +204,33 @@ Public Class HelpIntegration
         WICLocal = Clinic
         WICLocalOnLine = Clinic
         WINDOWS = Clinic
+        Application = Any
+        CHMOnly = Any
+        Disaster = Any
+        NotApplicable = Any
+        NotSet = Any
+        PC = Any
+        Regular = Any
+        SingleHelp = Any
+        WIC_none = Any
+        WindowedApplicaton = Any
+        SC = State
+        All = Any
+        AllModes = Any
+        BINARY = Any
+        Change = Any
+        Context = Any
+        [DEFAULT] = Any
+        Default_Help = Any
+        IntegratedMode = Any
+        MultiTabIndependent = Any
+        Onsite = Any
+        SingleFile = Any
+        Vendor = Any
+        WICVendor = Any
+        CertificationGuidedService = Clinic
+        CertificationMiscellaneous = CAS
+        VendorSetup = State
     End Enum
 
 #End Region

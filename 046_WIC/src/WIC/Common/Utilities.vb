@@ -106,6 +106,14 @@ Namespace WIC.Common
             AslCase = 46
             ServiceDeliveryMode = 47
             VendorAdminMode = 48
+            SC = State
+            Disaster = Clinic
+            ReadOnlyClinic = 49
+            ReadOnlyParticipantFolder = 50
+            CertGuidedService = Clinic
+            MiscellaneousService = CAS
+            VendorApp = State
+            SRO = State
         End Enum
 
         Public Enum LocalDBConnectionStatus

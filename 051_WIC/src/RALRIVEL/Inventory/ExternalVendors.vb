@@ -21,10 +21,13 @@ Namespace WIC.Inventory
         ''' <summary>
         ''' DirectCast throws InvalidCastException for an element that is not an ExternalVendor.
         ''' </summary>
-        Default Public Shadows ReadOnly Property Item(ByVal index As Integer) As ExternalVendor
+        Default Public Shadows Property Item(ByVal index As Integer) As ExternalVendor
             Get
                 Return DirectCast(MyBase.Item(index), ExternalVendor)
             End Get
+            Set(ByVal value As ExternalVendor)
+                MyBase.Item(index) = value
+            End Set
 
         End Property
 

@@ -10,6 +10,13 @@ Namespace WIC.Inventory
            ostBackordered
            ostPartialReceipt
            ostReceiptInFull
+           Active = ostOrdered
+           OnOrder = ostOrdered
+           Pending = ostOrdered
+           Cancel = ostCancelled
+           Cancelled = ostCancelled
+           BackOrder = ostBackordered
+           SpecialOrder = 7
        End Enum
 
 
@@ -17,6 +24,10 @@ Namespace WIC.Inventory
         itBFCounselor
         itParticipant
         itNonWicWoman
+        WomanCounselor = itParticipant
+        WomanBreastPumpIssuance = itParticipant
+        NonWicIssuance = itNonWicWoman
+        NOWIC = itBFCounselor
     End Enum
 
 End Namespace

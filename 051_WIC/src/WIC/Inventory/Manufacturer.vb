@@ -281,10 +281,13 @@ Public Class Manufacturers
     ''' Typed indexer. CType throws InvalidCastException if the stored element is not a
     ''' Manufacturer.
     ''' </summary>
-    Default Public ReadOnly Property Item(ByVal index As Integer) As Manufacturer
+    Default Public Property Item(ByVal index As Integer) As Manufacturer
         Get
             Return CType(MyBase.Item(index), Manufacturer)
         End Get
+        Set(ByVal value As Manufacturer)
+            MyBase.Item(index) = value
+        End Set
     End Property
 
 End Class

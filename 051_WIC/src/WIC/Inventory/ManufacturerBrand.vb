@@ -278,10 +278,13 @@ Public Class ManufacturerBrandListItems
     ''' Typed indexer. CType throws InvalidCastException if the stored element is not a
     ''' ManufacturerBrandListItem, including when it is a plain ManufacturerBrand.
     ''' </summary>
-    Default Public ReadOnly Property Item(ByVal index As Integer) As ManufacturerBrandListItem
+    Default Public Property Item(ByVal index As Integer) As ManufacturerBrandListItem
         Get
             Return CType(MyBase.Item(index), ManufacturerBrandListItem)
         End Get
+        Set(ByVal value As ManufacturerBrandListItem)
+            MyBase.Item(index) = value
+        End Set
     End Property
 
 #End Region

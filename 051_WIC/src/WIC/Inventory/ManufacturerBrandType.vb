@@ -285,10 +285,13 @@ Public Class ManufacturerBrandTypeListItems
     ''' Typed indexer. CType throws InvalidCastException if the stored element is not a
     ''' ManufacturerBrandTypeListItem, including when it is a plain ManufacturerBrandType.
     ''' </summary>
-    Default Public ReadOnly Property Item(ByVal index As Integer) As ManufacturerBrandTypeListItem
+    Default Public Property Item(ByVal index As Integer) As ManufacturerBrandTypeListItem
         Get
             Return CType(MyBase.Item(index), ManufacturerBrandTypeListItem)
         End Get
+        Set(ByVal value As ManufacturerBrandTypeListItem)
+            MyBase.Item(index) = value
+        End Set
     End Property
 
 #End Region

@@ -214,13 +214,16 @@ Namespace WIC.Inventory
     Public Class OrderItems
         Inherits BusinessObjectCollection
 
-        Default Public Shadows ReadOnly Property Item(ByVal index As Integer) As OrderItem
+        Default Public Shadows Property Item(ByVal index As Integer) As OrderItem
             Get
 
                 ' An item of another type in the list makes this cast throw InvalidCastException.
                 Return CType(MyBase.Item(index), OrderItem)
 
             End Get
+            Set(ByVal value As OrderItem)
+                MyBase.Item(index) = value
+            End Set
         End Property
 
 #Region "Public Properties"

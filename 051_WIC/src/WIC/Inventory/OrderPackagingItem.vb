@@ -168,10 +168,13 @@ Namespace WIC.Inventory
     Public Class OrderPackagingItems
         Inherits BusinessObjectCollection
 
-        Default Public Shadows ReadOnly Property Item(ByVal index As Integer) As OrderPackagingItem
+        Default Public Shadows Property Item(ByVal index As Integer) As OrderPackagingItem
             Get
                 Return CType(MyBase.Item(index), OrderPackagingItem)
             End Get
+            Set(ByVal value As OrderPackagingItem)
+                MyBase.Item(index) = value
+            End Set
         End Property
 
     End Class

@@ -29,5 +29,15 @@ Namespace WIC.Security
 			Return u
 
 		End Function
+
+		''' <summary>
+		''' Credentials of an identity: a WIC user or a credentials holder as above; any other identity
+		''' (a Windows logon) calls as the process's default credentials.
+		''' </summary>
+		Public Overloads Shared Function GetCredentials(ByVal identity As System.Security.Principal.IIdentity) As System.Net.ICredentials
+			If TypeOf identity Is IUser Then Return GetCredentials(DirectCast(identity, IUser))
+			If TypeOf identity Is ISecurityCredentials Then Return GetCredentials(DirectCast(identity, ISecurityCredentials))
+			Return CredentialCache.DefaultCredentials
+		End Function
 	End Class
 End Namespace

@@ -1,7 +1,7 @@
 Imports RALRIVEL.Reporting
 
 
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
     ''' <summary>
     ''' Maps consigned breastfeeding stock items to the BFInventoryConsignedDetail_ttx table, one
     ''' field pair per reported column.

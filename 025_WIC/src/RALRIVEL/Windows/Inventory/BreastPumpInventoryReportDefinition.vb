@@ -1,6 +1,6 @@
 Imports RALRIVEL.Reporting
 Imports RALRIVEL.Inventory
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
     ''' <summary>
     ''' Definition for breast pump stock and loans. The flag chooses between DetailReportName and
     ''' SummaryReportName.

@@ -1,5 +1,5 @@
 Imports RALRIVEL.Reporting
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
     ''' <summary>
     ''' Field mapping that BreastPumpInventoryReportDefinition attaches, whichever report path its
     ''' flag selects.

@@ -1,7 +1,7 @@
 Imports RALRIVEL.Reporting
 Imports RALRIVEL.Inventory
 
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
     Public Class BreastPumpPendingReceiptsReportDefinition
         Inherits TTXReportDefinition
 

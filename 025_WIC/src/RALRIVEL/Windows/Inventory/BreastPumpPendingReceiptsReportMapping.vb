@@ -1,6 +1,6 @@
 Imports RALRIVEL.Reporting
 
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
     Public Class BreastPumpPendingReceiptsReportMapping
         Inherits TTXTableMapping
 

@@ -2,7 +2,7 @@ Imports RALRIVEL.Inventory
 Imports RALRIVEL.Reporting
 Imports System.Text
 
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
 
     Public Class BreastfeedingInventoryReportDefinition
         Inherits TTXReportDefinition

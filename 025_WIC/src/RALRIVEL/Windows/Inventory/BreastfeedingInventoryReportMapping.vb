@@ -1,6 +1,6 @@
 Imports RALRIVEL.Reporting
 
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
     ''' <summary>
     ''' This single mapping is used by BreastfeedingInventoryReportDefinition for both its detail
     ''' and summary layouts. One field list therefore serves both .rpt files.

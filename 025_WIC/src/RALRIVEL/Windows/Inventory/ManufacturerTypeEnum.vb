@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
     ''' <summary>
     ''' Manufacturer data type.
     ''' </summary>

@@ -1,6 +1,6 @@
 Imports RALRIVEL.Reporting
 
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
     ''' <summary>
     ''' Mapping for the multi-use breast pump detail listing. It is attached by
     ''' MultiUseBreastPumpDetailReportDefinition.

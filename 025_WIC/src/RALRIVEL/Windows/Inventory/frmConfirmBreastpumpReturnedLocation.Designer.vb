@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmConfirmBreastpumpReturnedLocation
     Inherits DRALENIA.BPDS.Windows.Forms.Form

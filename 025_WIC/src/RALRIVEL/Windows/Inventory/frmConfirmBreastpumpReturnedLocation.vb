@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
 Public Class frmConfirmBreastpumpReturnedLocation
     Inherits DRALENIA.BPDS.Windows.Forms.Form
 
@@ -11,8 +11,8 @@ Public Class frmConfirmBreastpumpReturnedLocation
     Private mConsignedTo As String
     Private mLoanedLocation As String
     Private mProduct As String
-    Private mInventoryItem As Ralrivel.Inventory.InventoryItem
-    Private mResourceManager As New RALRIVEL.Common.ResourceManager
+    Private mInventoryItem As WIC.Inventory.InventoryItem
+    Private mResourceManager As New WIC.Common.ResourceManager
     Private mBrokenRules As New DRALENIA.BPDS.Rules
 #End Region
 
@@ -54,11 +54,11 @@ Public Class frmConfirmBreastpumpReturnedLocation
         End Set
     End Property
 
-    Public Property InventoryItem() As Ralrivel.Inventory.InventoryItem
+    Public Property InventoryItem() As WIC.Inventory.InventoryItem
         Get
             Return mInventoryItem
         End Get
-        Set(ByVal Value As Ralrivel.Inventory.InventoryItem)
+        Set(ByVal Value As WIC.Inventory.InventoryItem)
             mInventoryItem = Value
         End Set
     End Property

@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmManageOrders
     Inherits DRALENIA.BPDS.Windows.Forms.Form
@@ -30,8 +30,8 @@ Partial Class frmManageOrders
     Friend WithEvents cboSupplier As System.Windows.Forms.ComboBox
     Friend WithEvents lblSupplier As System.Windows.Forms.Label
     Friend WithEvents uccToDate As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
-    Friend WithEvents dgOrderRequests As RALRIVEL.Windows.Common.DataGrid
-    Friend WithEvents grpOrderDate As RALRIVEL.Windows.Common.GroupBox
+    Friend WithEvents dgOrderRequests As WIC.Windows.Common.DataGrid
+    Friend WithEvents grpOrderDate As WIC.Windows.Common.GroupBox
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -46,13 +46,13 @@ Partial Class frmManageOrders
         Me.btnDelete = New System.Windows.Forms.Button
         Me.btnEdit = New System.Windows.Forms.Button
         Me.btnAdd = New System.Windows.Forms.Button
-        Me.dgOrderRequests = New RALRIVEL.Windows.Common.DataGrid
+        Me.dgOrderRequests = New WIC.Windows.Common.DataGrid
         Me.btnClose = New System.Windows.Forms.Button
         Me.uccFromDate = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
         Me.lblTo = New System.Windows.Forms.Label
         Me.lblFrom = New System.Windows.Forms.Label
         Me.uccToDate = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
-        Me.grpOrderDate = New RALRIVEL.Windows.Common.GroupBox(Me.components)
+        Me.grpOrderDate = New WIC.Windows.Common.GroupBox(Me.components)
         Me.btnCancelOrder = New System.Windows.Forms.Button
         Me.btnSearch = New System.Windows.Forms.Button
         Me.btnClear = New System.Windows.Forms.Button
@@ -112,7 +112,7 @@ Partial Class frmManageOrders
         Me.dgOrderRequests.DataMember = ""
         Me.dgOrderRequests.HeaderForeColor = System.Drawing.SystemColors.ControlText
         Me.dgOrderRequests.Location = New System.Drawing.Point(8, 96)
-        Me.dgOrderRequests.Mode = RALRIVEL.Windows.Common.SelectionMode.SingleSelectRow
+        Me.dgOrderRequests.Mode = WIC.Windows.Common.SelectionMode.SingleSelectRow
         Me.dgOrderRequests.Name = "dgOrderRequests"
         Me.dgOrderRequests.RowHeadersVisible = False
         Me.dgOrderRequests.Size = New System.Drawing.Size(452, 240)

@@ -14,7 +14,7 @@ Imports RALRIVEL.LocalCache
 Imports RALRIVEL.Reporting
 Imports DRALENIA.BPDS.Windows
 
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
 ''' <summary>
 ''' Screen for searching supply orders by date range and supplier, and for adding, editing,
 ''' deleting, cancelling, approving and printing them. Every action checks the staff member's access

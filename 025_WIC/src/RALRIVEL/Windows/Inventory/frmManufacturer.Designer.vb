@@ -1,4 +1,4 @@
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
 Partial Class frmManufacturer
     Inherits DRALENIA.BPDS.Windows.Forms.Form
 
@@ -19,14 +19,14 @@ Partial Class frmManufacturer
     Friend WithEvents btnEdit As System.Windows.Forms.Button
     Friend WithEvents btnDelete As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
-    Friend WithEvents dgManufacturer As RALRIVEL.Windows.Common.DataGrid
+    Friend WithEvents dgManufacturer As WIC.Windows.Common.DataGrid
     Friend WithEvents btnPackaging As System.Windows.Forms.Button
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Me.dgManufacturer = New RALRIVEL.Windows.Common.DataGrid
+        Me.dgManufacturer = New WIC.Windows.Common.DataGrid
         Me.btnAdd = New System.Windows.Forms.Button
         Me.btnEdit = New System.Windows.Forms.Button
         Me.btnDelete = New System.Windows.Forms.Button
@@ -43,7 +43,7 @@ Partial Class frmManufacturer
         Me.dgManufacturer.DataMember = ""
         Me.dgManufacturer.HeaderForeColor = System.Drawing.SystemColors.ControlText
         Me.dgManufacturer.Location = New System.Drawing.Point(8, 8)
-        Me.dgManufacturer.Mode = RALRIVEL.Windows.Common.SelectionMode.ssMultiExtendedSelect
+        Me.dgManufacturer.Mode = WIC.Windows.Common.SelectionMode.ssMultiExtendedSelect
         Me.dgManufacturer.Name = "dgManufacturer"
         Me.dgManufacturer.Size = New System.Drawing.Size(584, 304)
         Me.dgManufacturer.TabIndex = 0

@@ -12,7 +12,7 @@ Imports RALRIVEL.ServiceAgents
 Imports DRALENIA.BPDS.DataAccess
 #End Region
 
-Namespace RALRIVEL.Windows.Inventory
+Namespace WIC.Windows.Inventory
 ''' <summary>
 ''' One dialog serves six lists, chosen by FormMode: manufacturers, brands, brand types, products,
 ''' suppliers and inventory locations. The mode decides the service call, the grid columns, the help
@@ -552,7 +552,7 @@ Public Class frmManufacturer
     End Sub
 
     ' return the product name for the product id
-    Private Function GetProductName(ByVal productId As Integer, ByVal productListItems As RALRIVEL.Inventory.ProductListItems) As String
+    Private Function GetProductName(ByVal productId As Integer, ByVal productListItems As WIC.Inventory.ProductListItems) As String
         Dim translator As New Translator
         Dim filters As New Filters ' create filters to narrow data retrieval
 
@@ -591,7 +591,7 @@ Public Class frmManufacturer
         Try
 
             filters.Add(New Filter("LocationId", OperatorType.Equal, locationId), ComparerType.AndComparer)
-            localReferenceData.GetData(LocalReferenceData.TableEnum.Location, RALRIVEL.Security.Mapping.LocationListItemMapping.GetMappings, locationListItems, filters, False)
+            localReferenceData.GetData(LocalReferenceData.TableEnum.Location, WIC.Security.Mapping.LocationListItemMapping.GetMappings, locationListItems, filters, False)
             'New Addition for #5699.
             Dim locationName As String = String.Empty
             If locationListItems.Count = 1 Then
@@ -600,7 +600,7 @@ Public Class frmManufacturer
                 filters.Clear()
                 filters.Add(New Filter("ServiceSiteId", OperatorType.Equal, locationListItems(0).ClinicId), ComparerType.AndComparer)
                 filters.Add(New Filter("AgencyId", OperatorType.Equal, locationListItems(0).AgencyId), ComparerType.AndComparer)
-                localReferenceData.GetData(LocalReferenceData.TableEnum.ServiceSite, RALRIVEL.Utilities.Mapping.ServiceSiteMapping.GetMappings, serviceSite, filters, False)
+                localReferenceData.GetData(LocalReferenceData.TableEnum.ServiceSite, WIC.Utilities.Mapping.ServiceSiteMapping.GetMappings, serviceSite, filters, False)
 
                 If serviceSite.Count > 0 Then
                     locationName = serviceSite(0).Name
@@ -629,7 +629,7 @@ Public Class frmManufacturer
         Dim dictionaryListItems As New DictionaryListItems
         Try
             Dim classDescr As String = String.Empty
-            dictionaryListItems = RALRIVEL.LocalCache.Dictionary.GetList(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.ProductClass, False, False)
+            dictionaryListItems = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.ProductClass, False, False)
             filters.Add(New Filter("ExternalID", OperatorType.Equal, productClassCode), ComparerType.AndComparer)
             dictionaryListItems = dictionaryListItems.Search(filters)
             If dictionaryListItems.Count > 0 Then
@@ -655,7 +655,7 @@ Public Class frmManufacturer
                 Return String.Empty
             End If
 
-            dictionaryListItems = RALRIVEL.LocalCache.Dictionary.GetList(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.ProductSubClass, False, False)
+            dictionaryListItems = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.ProductSubClass, False, False)
             filter.Add(New Filter("ExternalID", OperatorType.Equal, subclassCode), ComparerType.AndComparer)
             dictionaryListItems = dictionaryListItems.Search(filter)
             If dictionaryListItems.Count > 0 Then
@@ -681,7 +681,7 @@ Public Class frmManufacturer
         Dim filter As New Filters
 
         Try
-            dictionaryListItems = RALRIVEL.LocalCache.Dictionary.GetList(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.ProductUOM, False, False)
+            dictionaryListItems = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.ProductUOM, False, False)
             filter.Add(New Filter("ExternalID", OperatorType.Equal, uomCode), ComparerType.AndComparer)
             dictionaryListItems = dictionaryListItems.Search(filter)
 
@@ -711,7 +711,7 @@ Public Class frmManufacturer
                 Return String.Empty
             End If
 
-            dictionaryListItems = RALRIVEL.LocalCache.Dictionary.GetList(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.ProductClassType, False, False)
+            dictionaryListItems = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.ProductClassType, False, False)
             filter.Add(New Filter("ExternalID", OperatorType.Equal, subClassUseCode), ComparerType.AndComparer)
             dictionaryListItems = dictionaryListItems.Search(filter)
             If dictionaryListItems.Count > 0 Then
@@ -737,7 +737,7 @@ Public Class frmManufacturer
                 Return String.Empty
             End If
 
-            dictionaryListItems = RALRIVEL.LocalCache.Dictionary.GetList(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.ProductSubClassType, False, False)
+            dictionaryListItems = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.ProductSubClassType, False, False)
             filter.Add(New Filter("ExternalID", OperatorType.Equal, subClassTypeCode), ComparerType.AndComparer)
             dictionaryListItems = dictionaryListItems.Search(filter)
             If dictionaryListItems.Count > 0 Then
@@ -762,7 +762,7 @@ Public Class frmManufacturer
         Dim dictionaryListItems As New DictionaryListItems
         Dim filters As New Filters
         Try
-            dictionaryListItems = RALRIVEL.LocalCache.Dictionary.GetList(RALRIVEL.LocalCache.Dictionary.DictionaryCategoryEnum.ProductStatus, False, False)
+            dictionaryListItems = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.ProductStatus, False, False)
             filters.Add(New Filter("ExternalID", OperatorType.Equal, statusCode), ComparerType.AndComparer)
             dictionaryListItems = dictionaryListItems.Search(filters)
             If dictionaryListItems.Count > 0 Then
@@ -788,22 +788,22 @@ Public Class frmManufacturer
         ' not listed leaves feature at its default enum value and the display text empty.
         Select Case mFormMode
             Case ManufacturerTypeEnum.mtProductList
-                feature = RALRIVEL.Security.FeatureTypeEnum.IBProduct
+                feature = WIC.Security.FeatureTypeEnum.IBProduct
                 mModeDisplayText = "Product"
             Case ManufacturerTypeEnum.mtManufacturerList
-                feature = RALRIVEL.Security.FeatureTypeEnum.IBManufacturer
+                feature = WIC.Security.FeatureTypeEnum.IBManufacturer
                 mModeDisplayText = "Manufacturer"
             Case ManufacturerTypeEnum.mtManufacturerBrandList
-                feature = RALRIVEL.Security.FeatureTypeEnum.IBManufacturerBrand
+                feature = WIC.Security.FeatureTypeEnum.IBManufacturerBrand
                 mModeDisplayText = "Manufacturer Brand"
             Case ManufacturerTypeEnum.mtManufacturerBrandTypeList
-                feature = RALRIVEL.Security.FeatureTypeEnum.IBManufacturerBrandType
+                feature = WIC.Security.FeatureTypeEnum.IBManufacturerBrandType
                 mModeDisplayText = "Manufacturer Brand Type"
             Case ManufacturerTypeEnum.mtSuppliersList
-                feature = RALRIVEL.Security.FeatureTypeEnum.IBSupplier
+                feature = WIC.Security.FeatureTypeEnum.IBSupplier
                 mModeDisplayText = "Supplier"
             Case ManufacturerTypeEnum.mtLocationList
-                feature = RALRIVEL.Security.FeatureTypeEnum.IBLocation
+                feature = WIC.Security.FeatureTypeEnum.IBLocation
                 mModeDisplayText = "Location"
         End Select
         mUserHasAddPermission = ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Add, feature)
@@ -821,9 +821,9 @@ Public Class frmManufacturer
 
         'set up the help namespace for HTML help 1.x
         Me.HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & _
-                                         RALRIVEL.Common.HelpIntegration.GetHelpPath( _
-                                            RALRIVEL.Common.HelpIntegration.MainExecutableEnum.RALRIVEL, _
-                                            RALRIVEL.Common.HelpIntegration.MainExecutableModeEnum.Application)
+                                         WIC.Common.HelpIntegration.GetHelpPath( _
+                                            WIC.Common.HelpIntegration.MainExecutableEnum.RALRIVEL, _
+                                            WIC.Common.HelpIntegration.MainExecutableModeEnum.Application)
 
         Try
 

@@ -188,7 +188,7 @@ Public Class frmBreastfeedingInventoryReports
             ' If the user cancels, nothing is fetched.
             If theFrm.ShowDialog() = DialogResult.OK Then
 
-                translator.fromXML(ServiceInstance.InventoryServices.GetBreastPumpPendingReceiptsListItems(subClassUse), CObj(theItems))
+                translator.fromXML(ServiceAgents.ServiceInstance.InventoryServices.GetBreastPumpPendingReceiptsListItems(subClassUse), CObj(theItems))
 
                 ' When nothing is pending, a message is shown and no report is produced.
                 If theItems.Count > 0 Then
@@ -256,7 +256,7 @@ Public Class frmBreastfeedingInventoryReports
 
             If theFrm.ShowDialog() = DialogResult.OK Then
 
-                translator.fromXML(ServiceInstance.InventoryServices.GetMultipleUseBreastpumpDetailListItems(), CObj(theItems))
+                translator.fromXML(ServiceAgents.ServiceInstance.InventoryServices.GetMultipleUseBreastpumpDetailListItems(), CObj(theItems))
 
                 ReDim theParams(2)
                 theParams(0) = New ReportParameter

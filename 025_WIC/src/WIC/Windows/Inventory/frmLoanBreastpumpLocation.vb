@@ -120,7 +120,7 @@ Public Class frmLoanBreastpumpLocation
 
         ' Setting Handled drops the keystroke, so only characters accepted by
         ' IsAlphaAndSpecialChar reach the box.
-        e.Handled = Not Utilities.IsAlphaAndSpecialChar((AscW(e.KeyChar)))
+        e.Handled = Not WIC.Common.Utilities.IsAlphaAndSpecialChar((AscW(e.KeyChar)))
 
     End Sub
 

@@ -486,7 +486,7 @@ Public Class frmManageInventory
     End Sub
 
     Private Sub txtID_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtID.KeyPress
-        If e.KeyChar = ControlChars.Space Then
+        If e.KeyChar = " "c Then
             'Eat the character
             e.Handled = True
         Else

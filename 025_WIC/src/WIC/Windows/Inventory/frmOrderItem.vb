@@ -152,7 +152,7 @@ Public Class frmOrderItem
             ' LoadPackagings; the Finally block reattaches it even when loading fails.
             RemoveHandler cboProducts.SelectedIndexChanged, AddressOf cboProducts_SelectedIndexChanged
             ' Get product collection
-            translator.fromXML(ServiceInstance.InventoryServices.GetProducts, products)
+            translator.fromXML(ServiceAgents.ServiceInstance.InventoryServices.GetProducts, products)
 
             If products.Count > 0 Then
 
@@ -405,7 +405,7 @@ Public Class frmOrderItem
             mOrderPackagingItems = New WIC.Inventory.OrderPackagingItems
 
             ' Get packaging collection
-            translator.fromXML(ServiceInstance.InventoryServices.GetPackagingConfigurations, mOrderPackagingItems)
+            translator.fromXML(ServiceAgents.ServiceInstance.InventoryServices.GetPackagingConfigurations, mOrderPackagingItems)
 
 
             If mFormMode = Common.FormModeTypeEnum.Update Then
@@ -478,7 +478,7 @@ Public Class frmOrderItem
 
                 ' The reply is loaded back into mOrderRequest; a new item reads OrderRequestId
                 ' from it below, so the request save must come first.
-                translator.fromXML(ServiceInstance.InventoryServices.SaveOrderRequest(requestBuffer), mOrderRequest)
+                translator.fromXML(ServiceAgents.ServiceInstance.InventoryServices.SaveOrderRequest(requestBuffer), mOrderRequest)
 
             End If
 
@@ -524,7 +524,7 @@ Public Class frmOrderItem
 
                 translator.toXML(mOrderItem, strRequest)
 
-                translator.fromXML(ServiceInstance.InventoryServices.SaveOrderItem(strRequest), mOrderItem)
+                translator.fromXML(ServiceAgents.ServiceInstance.InventoryServices.SaveOrderItem(strRequest), mOrderItem)
 
             End If
 
@@ -687,7 +687,7 @@ Public Class frmOrderItem
                     mOrderPackagingItems = New WIC.Inventory.OrderPackagingItems
 
                     ' Get packaging collection
-                    translator.fromXML(ServiceInstance.InventoryServices.GetPackagingConfigurations, mOrderPackagingItems)
+                    translator.fromXML(ServiceAgents.ServiceInstance.InventoryServices.GetPackagingConfigurations, mOrderPackagingItems)
 
                     translator = Nothing
 

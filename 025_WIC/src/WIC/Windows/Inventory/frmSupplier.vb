@@ -219,7 +219,7 @@ Public Class frmSupplier
             Me.mExternalVendor.Telephone = Me.umeTelephone.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim
 
             oTranslator.toXML(Me.mExternalVendor, sXML)
-            sXML = ServiceInstance.InventoryServices.SaveSupplier(sXML)
+            sXML = ServiceAgents.ServiceInstance.InventoryServices.SaveSupplier(sXML)
             ' The service reply is read back into the same object, so the caller's ExternalVendor
             ' reflects what was saved.
             oTranslator.fromXML(sXML, CType(Me.mExternalVendor, BusinessObject))

@@ -23,5 +23,36 @@ Public Enum FormModeTypeEnum
     Lookup = fmtView
     Searching = fmtView
     None = fmtView
+    EntryMode = fmtAdd
+    ActionNew = fmtAdd
+    UpdateMode = fmtEdit
+    ActionEdit = fmtEdit
+    Viewing = fmtView
+    [ReadOnly] = fmtView
+    READ_ONLY = fmtView
+    Display = fmtView
+    DisplayOnly = fmtView
+    Inquire = fmtView
+    Browse = fmtView
+    BrowseMode = fmtView
+    DefaultReadOnly = fmtView
+    Search = fmtView
+    Delete = fmtView
+    Adding = fmtAdd
+    Add_Mode = fmtAdd
+    NewRecord = fmtAdd
+    CreateFromWizard = fmtAdd
+    MasterAddWizard = fmtAdd
+    NewModeType = fmtAdd
+    addType = fmtAdd
+    AllowCreateAppend = fmtAdd
+    AddEdit = fmtAdd
+    Review = fmtAdd
+    Usage = fmtAdd
+    Editing = fmtEdit
+    EditExisting = fmtEdit
+    Save = fmtEdit
+    Admin = fmtEdit
+    Normal = fmtEdit
 End Enum
 End Namespace

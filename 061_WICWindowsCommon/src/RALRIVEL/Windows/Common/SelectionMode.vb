@@ -29,5 +29,16 @@ Public Enum SelectionMode
     SingleCell = SingleSelect
     SingleCellSelector = SingleSelect
     Standard = SingleSelect
+    SingleSelectRow = SingleSelect
+    RowHeader = SingleSelect
+    CELL_SELECT = SingleSelect
+    MultiRowSelect = MultiSelect
+    ssMultiExtendedSelect = MultiSelect
+    [ReadOnly] = NoSelect
+    Normal = SingleSelect
+    NotSet = SingleSelect
+    Row = SingleSelect
+    Block = MultiSelect
+    [Default] = SingleSelect
 End Enum
 End Namespace

@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict Off
 
 Imports WIC.Windows.Vendor
-Namespace Global.RALRIVEL.Windows.Vendor
+Namespace Global.WIC.Windows.Vendor
 
     Partial Public Class ctlContractApproval
         Inherits AppWizUserControlBase
@@ -11,10 +11,10 @@ Namespace Global.RALRIVEL.Windows.Vendor
 #Region " Windows Form Designer generated code "
 
         Private components As System.ComponentModel.IContainer
-        Friend WithEvents grpVendorContract As RALRIVEL.Windows.Common.GroupBox
+        Friend WithEvents grpVendorContract As WIC.Windows.Common.GroupBox
         Friend WithEvents lblStartDate As System.Windows.Forms.Label
         Friend WithEvents lblFiscalYear As System.Windows.Forms.Label
-        Friend WithEvents umeFiscalYear As RALRIVEL.Windows.Common.UltraMaskedEditControl
+        Friend WithEvents umeFiscalYear As WIC.Windows.Common.UltraMaskedEditControl
         Friend WithEvents nudFiscalYear As System.Windows.Forms.NumericUpDown
         Friend WithEvents uccStartDate As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
         Friend WithEvents lblEndDate As System.Windows.Forms.Label
@@ -26,9 +26,9 @@ Namespace Global.RALRIVEL.Windows.Vendor
             Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(ctlContractApproval))
             Dim DateButton5 As Infragistics.Win.UltraWinSchedule.CalendarCombo.DateButton = New Infragistics.Win.UltraWinSchedule.CalendarCombo.DateButton
             Me.lblFiscalYear = New System.Windows.Forms.Label
-            Me.umeFiscalYear = New RALRIVEL.Windows.Common.UltraMaskedEditControl
+            Me.umeFiscalYear = New WIC.Windows.Common.UltraMaskedEditControl
             Me.nudFiscalYear = New System.Windows.Forms.NumericUpDown
-            Me.grpVendorContract = New RALRIVEL.Windows.Common.GroupBox(Me.components)
+            Me.grpVendorContract = New WIC.Windows.Common.GroupBox(Me.components)
             Me.uccEndDate = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
             Me.lblEndDate = New System.Windows.Forms.Label
             Me.uccStartDate = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo

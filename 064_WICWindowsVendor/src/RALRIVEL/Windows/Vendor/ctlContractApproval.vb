@@ -7,13 +7,13 @@ Imports DRALENIA.BPDS.Windows
 Imports DRALENIA.BPDS.Windows.Forms
 Imports DRALENIA.BPDS.DataAccess
 Imports DRALENIA.BPDS.DataAccess.XSD.ShareConstTableAdapters
-Imports RALRIVEL.ServiceAgents
-Imports RALRIVEL.Common
-Imports RALRIVEL.Windows.Common
-Imports RALRIVEL.Vendor
+Imports WIC.ServiceAgents
+Imports WIC.Common
+Imports WIC.Windows.Common
+Imports WIC.Vendor
 
 
-Namespace Global.RALRIVEL.Windows.Vendor
+Namespace Global.WIC.Windows.Vendor
 
     Partial Public Class ctlContractApproval
 
@@ -171,7 +171,7 @@ Namespace Global.RALRIVEL.Windows.Vendor
         Public Overrides Sub Verify()
 
             ' -- setup data
-            Dim resMgr As New RALRIVEL.Common.ResourceManager
+            Dim resMgr As New WIC.Common.ResourceManager
             Dim rules As New Rules
 
             Try

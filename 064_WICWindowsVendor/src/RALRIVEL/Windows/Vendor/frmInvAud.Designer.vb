@@ -1,5 +1,5 @@
 Imports WIC.Windows.Vendor
-Namespace Global.RALRIVEL.Windows.Vendor
+Namespace Global.WIC.Windows.Vendor
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmInvAud
     Inherits DRALENIA.BPDS.Windows.Forms.Form

@@ -1,44 +1,44 @@
 Imports WIC.Windows.Vendor
-Imports RALRIVEL.Windows.Common
-Imports RALRIVEL.ServiceAgents
-Imports RALRIVEL.Vendor
-Imports RALRIVEL.Security
-Imports RALRIVEL.FoodInstruments
+Imports WIC.Windows.Common
+Imports WIC.ServiceAgents
+Imports WIC.Vendor
+Imports WIC.Security
+Imports WIC.FoodInstruments
 
-Namespace Global.RALRIVEL.Windows.Vendor
+Namespace Global.WIC.Windows.Vendor
 Public Class frmInvAud
 
     Private mFormMode As FormModeTypeEnum
-    Private mParentOccurence As RALRIVEL.Vendor.Occurence
-    Private mFirstOccurence As RALRIVEL.Vendor.Occurence
-    Private mSecondOccurence As RALRIVEL.Vendor.Occurence
-    Private mInvAudit1 As RALRIVEL.Vendor.InvAudit
-    Private mInvAudit2 As RALRIVEL.Vendor.InvAudit
-    Private mInvAuditEntries1 As New RALRIVEL.Vendor.InvAuditEntries
-    Private mInvAuditEntries2 As New RALRIVEL.Vendor.InvAuditEntries
-    Protected mResourceManager As New RALRIVEL.Common.ResourceManager
+    Private mParentOccurence As WIC.Vendor.Occurence
+    Private mFirstOccurence As WIC.Vendor.Occurence
+    Private mSecondOccurence As WIC.Vendor.Occurence
+    Private mInvAudit1 As WIC.Vendor.InvAudit
+    Private mInvAudit2 As WIC.Vendor.InvAudit
+    Private mInvAuditEntries1 As New WIC.Vendor.InvAuditEntries
+    Private mInvAuditEntries2 As New WIC.Vendor.InvAuditEntries
+    Protected mResourceManager As New WIC.Common.ResourceManager
 
-    Private mVendorInfo As RALRIVEL.Vendor.VendorInfo
-    Private mTrainingScheduledItem As RALRIVEL.Vendor.TrainingScheduledItem
+    Private mVendorInfo As WIC.Vendor.VendorInfo
+    Private mTrainingScheduledItem As WIC.Vendor.TrainingScheduledItem
     Private mIsPrint As Boolean
 
-    Private mdicFDIs As New Dictionary(Of Int64, RALRIVEL.FoodInstruments.FoodDistributionItem)
+    Private mdicFDIs As New Dictionary(Of Int64, WIC.FoodInstruments.FoodDistributionItem)
     Private mdicFDIsOriginal As New List(Of Int32)
     Private mdicUPCsOriginal As New List(Of String)
-    Private mdicFDIsByUPC As New Dictionary(Of String, RALRIVEL.FoodInstruments.FoodDistributionItem)
+    Private mdicFDIsByUPC As New Dictionary(Of String, WIC.FoodInstruments.FoodDistributionItem)
     ''' <summary>
     ''' The default -1 matches neither stage, so callers must set Stage before the form loads.
     ''' </summary>
     Private mStage As Int32 = -1
     Private mUseUpc As Boolean = False
-    Private mdicUPC As New Dictionary(Of String, RALRIVEL.FoodInstruments.UPC)
+    Private mdicUPC As New Dictionary(Of String, WIC.FoodInstruments.UPC)
     Private mlstUpcsInUse As New List(Of String)
     Private mdicUPCDesc As New Dictionary(Of String, String)
-    Private mdicStaffMembers As New Dictionary(Of String, RALRIVEL.Security.UserProfile)
+    Private mdicStaffMembers As New Dictionary(Of String, WIC.Security.UserProfile)
 
     Private mTitleBar As String = String.Empty
-    Private mFDIs As New RALRIVEL.FoodInstruments.FooddistributionItems
-    Private mUPCs As New RALRIVEL.FoodInstruments.UPCs
+    Private mFDIs As New WIC.FoodInstruments.FooddistributionItems
+    Private mUPCs As New WIC.FoodInstruments.UPCs
 
     Friend HelpProvider1 As New System.Windows.Forms.HelpProvider
     ''' <summary>
@@ -54,83 +54,83 @@ Public Class frmInvAud
     ''' </summary>
     Private Class dgvCols
 
-        Public Shared Distribution_Item As New RALRIVEL.Windows.Common.DgvColDescription( _
+        Public Shared Distribution_Item As New WIC.Windows.Common.DgvColDescription( _
                                "Distribution_Item", TypeCode.String, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 270, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly)
-        Public Shared Price1 As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 270, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly)
+        Public Shared Price1 As New WIC.Windows.Common.DgvColDescription( _
                                "1st<CRLF>Price", TypeCode.Decimal, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 60, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "$#,##0.00")
-        Public Shared Shelf1 As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 60, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "$#,##0.00")
+        Public Shared Shelf1 As New WIC.Windows.Common.DgvColDescription( _
                                "1st<CRLF>Shelf", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
-        Public Shared Storage1 As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+        Public Shared Storage1 As New WIC.Windows.Common.DgvColDescription( _
                                "1st<CRLF>Storage", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
-        Public Shared Total_1st As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+        Public Shared Total_1st As New WIC.Windows.Common.DgvColDescription( _
                                "1st<CRLF>Total", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
-        Public Shared Receipts As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+        Public Shared Receipts As New WIC.Windows.Common.DgvColDescription( _
                                "Received", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
-        Public Shared Redeemed As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+        Public Shared Redeemed As New WIC.Windows.Common.DgvColDescription( _
                                "Redeemed", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
-        Public Shared Price2 As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+        Public Shared Price2 As New WIC.Windows.Common.DgvColDescription( _
                                "2nd<CRLF>Price", TypeCode.Decimal, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 60, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "$#,##0.00")
-        Public Shared Shelf2 As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 60, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "$#,##0.00")
+        Public Shared Shelf2 As New WIC.Windows.Common.DgvColDescription( _
                                "2nd<CRLF>Shelf", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
-        Public Shared Storage2 As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+        Public Shared Storage2 As New WIC.Windows.Common.DgvColDescription( _
                                "2nd<CRLF>Storage", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
-        Public Shared Total_2nd As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+        Public Shared Total_2nd As New WIC.Windows.Common.DgvColDescription( _
                                "2nd<CRLF>Total", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
         ''' <summary>
         ''' This hidden key links each row to its distribution item; the redemption, export and
         ''' details lookups use it.
         ''' </summary>
-        Public Shared DistributionItemID As New RALRIVEL.Windows.Common.DgvColDescription( _
+        Public Shared DistributionItemID As New WIC.Windows.Common.DgvColDescription( _
                                "DistributionItemID", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.No, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.No, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
         ''' <summary>
         ''' This hidden column counts how many UPC entries were merged into the row.
         ''' </summary>
-        Public Shared UPCCount As New RALRIVEL.Windows.Common.DgvColDescription( _
+        Public Shared UPCCount As New WIC.Windows.Common.DgvColDescription( _
                                "UPCCount", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.No, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
-        Public Shared Net As New RALRIVEL.Windows.Common.DgvColDescription( _
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.No, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+        Public Shared Net As New WIC.Windows.Common.DgvColDescription( _
                                "Audit Total", TypeCode.Int32, _
-                               RALRIVEL.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Show.Yes, 1, _
-                               RALRIVEL.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
+                               WIC.Windows.Common.DgvColDescription.ColumnType.TextBoxColumn, _
+                               WIC.Windows.Common.DgvColDescription.Show.Yes, 1, _
+                               WIC.Windows.Common.DgvColDescription.Editability.ReadOnly, "#,##0")
 
     End Class
 
@@ -185,21 +185,21 @@ Public Class frmInvAud
         End Set
     End Property
 
-    Public Property FormMode() As RALRIVEL.Windows.Common.FormModeTypeEnum
+    Public Property FormMode() As WIC.Windows.Common.FormModeTypeEnum
         Get
             FormMode = mFormMode
         End Get
-        Set(Value As RALRIVEL.Windows.Common.FormModeTypeEnum)
+        Set(Value As WIC.Windows.Common.FormModeTypeEnum)
             mFormMode = Value
             Select Case Value
                 ' Delete and View modes hide Save; View also disables export.
-                Case RALRIVEL.Windows.Common.FormModeTypeEnum.Edit
+                Case WIC.Windows.Common.FormModeTypeEnum.Edit
                     btnCancel.Text = "&Cancel"
                     btnSave.Visible = True
-                Case RALRIVEL.Windows.Common.FormModeTypeEnum.Delete
+                Case WIC.Windows.Common.FormModeTypeEnum.Delete
                     btnSave.Visible = False
                     btnCancel.Text = "Close"
-                Case RALRIVEL.Windows.Common.FormModeTypeEnum.View
+                Case WIC.Windows.Common.FormModeTypeEnum.View
                     btnExportList.Enabled = False
                     btnSave.Visible = False
                     btnCancel.Text = "Close"
@@ -213,36 +213,36 @@ Public Class frmInvAud
         End Get
     End Property
 
-    Public Property ParentOccurence() As RALRIVEL.Vendor.Occurence
+    Public Property ParentOccurence() As WIC.Vendor.Occurence
         Get
             ParentOccurence = mParentOccurence
         End Get
-        Set(Value As RALRIVEL.Vendor.Occurence)
+        Set(Value As WIC.Vendor.Occurence)
             mParentOccurence = Value
         End Set
     End Property
-    Public Property FirstOccurence() As RALRIVEL.Vendor.Occurence
+    Public Property FirstOccurence() As WIC.Vendor.Occurence
         Get
             FirstOccurence = mFirstOccurence
         End Get
-        Set(Value As RALRIVEL.Vendor.Occurence)
+        Set(Value As WIC.Vendor.Occurence)
             mFirstOccurence = Value
         End Set
     End Property
-    Public Property SecondOccurence() As RALRIVEL.Vendor.Occurence
+    Public Property SecondOccurence() As WIC.Vendor.Occurence
         Get
             SecondOccurence = mSecondOccurence
         End Get
-        Set(Value As RALRIVEL.Vendor.Occurence)
+        Set(Value As WIC.Vendor.Occurence)
             mSecondOccurence = Value
         End Set
     End Property
 
-    Public Property VendorInfo() As RALRIVEL.Vendor.VendorInfo
+    Public Property VendorInfo() As WIC.Vendor.VendorInfo
         Get
             VendorInfo = mVendorInfo
         End Get
-        Set(ByVal Value As RALRIVEL.Vendor.VendorInfo)
+        Set(ByVal Value As WIC.Vendor.VendorInfo)
             mVendorInfo = Value
         End Set
     End Property
@@ -326,15 +326,15 @@ Public Class frmInvAud
 
         ' A new audit is created only for a first visit in Edit mode. Otherwise it is fetched
         ' through FirstOccurence, which must then be set.
-        If mStage = 0 AndAlso FormMode = RALRIVEL.Windows.Common.FormModeTypeEnum.Edit Then
-            mInvAudit1 = New RALRIVEL.Vendor.InvAudit
+        If mStage = 0 AndAlso FormMode = WIC.Windows.Common.FormModeTypeEnum.Edit Then
+            mInvAudit1 = New WIC.Vendor.InvAudit
             mInvAudit1.FirstVisit = "Y"
             mInvAudit1.AuditDate = Now
             mInvAudit1.VendorID = mVendorInfo.Vendor.VendorId
-            mInvAuditEntries1 = New RALRIVEL.Vendor.InvAuditEntries
+            mInvAuditEntries1 = New WIC.Vendor.InvAuditEntries
         Else
-            mInvAudit1 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditByEventID(mFirstOccurence.OccurenceID)
-            mInvAuditEntries1 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditEntries(mInvAudit1.InvAuditID)
+            mInvAudit1 = WIC.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditByEventID(mFirstOccurence.OccurenceID)
+            mInvAuditEntries1 = WIC.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditEntries(mInvAudit1.InvAuditID)
         End If
         UseUpc = mInvAudit1.UseUPC = "Y"
 
@@ -346,16 +346,16 @@ Public Class frmInvAud
     Private Sub LoadSecondAudit()
         ' A new second audit is created only in stage 1 Edit mode. Otherwise it is fetched through
         ' SecondOccurence, which must then be set.
-        If mStage = 1 AndAlso FormMode = RALRIVEL.Windows.Common.FormModeTypeEnum.Edit Then
-            mInvAudit2 = New RALRIVEL.Vendor.InvAudit
+        If mStage = 1 AndAlso FormMode = WIC.Windows.Common.FormModeTypeEnum.Edit Then
+            mInvAudit2 = New WIC.Vendor.InvAudit
             mInvAudit2.FirstVisit = "N"
             mInvAudit2.AuditDate = Now
             mInvAudit2.VendorID = mVendorInfo.Vendor.VendorId
-            mInvAuditEntries2 = New RALRIVEL.Vendor.InvAuditEntries
+            mInvAuditEntries2 = New WIC.Vendor.InvAuditEntries
             mInvAudit2.FirstVisit = "N"
         Else
-            mInvAudit2 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditByEventID(mSecondOccurence.OccurenceID)
-            mInvAuditEntries2 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditEntries(mInvAudit2.InvAuditID)
+            mInvAudit2 = WIC.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditByEventID(mSecondOccurence.OccurenceID)
+            mInvAuditEntries2 = WIC.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditEntries(mInvAudit2.InvAuditID)
         End If
 
         If mInvAudit2 Is Nothing Then
@@ -493,13 +493,13 @@ Public Class frmInvAud
                 frm.DicUPCByUPC = mdicUPC
                 frm.DicFDIByUPC = mdicFDIsByUPC
                 Dim lstUpcs As New List(Of String)
-                For Each iae As RALRIVEL.Vendor.InvAuditEntry In CType(mInvAuditEntries1, System.Collections.ArrayList)
+                For Each iae As WIC.Vendor.InvAuditEntry In CType(mInvAuditEntries1, System.Collections.ArrayList)
                     lstUpcs.Add(iae.UPCCode)
                 Next
                 frm.ListOfInitialInventoryUPC = lstUpcs
             Else
                 Dim lstIds As New List(Of Int64)
-                For Each iae As RALRIVEL.Vendor.InvAuditEntry In CType(mInvAuditEntries1, System.Collections.ArrayList)
+                For Each iae As WIC.Vendor.InvAuditEntry In CType(mInvAuditEntries1, System.Collections.ArrayList)
                     lstIds.Add(iae.DistributionItemID)
                 Next
                 frm.ListOfInitialInventoryID = lstIds
@@ -519,7 +519,7 @@ Public Class frmInvAud
             If iResult = System.Windows.Forms.DialogResult.OK Then
                 mInvAudit1 = frm.Audit
                 ' Entries are reloaded from the service rather than taken from the entry form.
-                mInvAuditEntries1 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditEntries(mInvAudit1.InvAuditID)
+                mInvAuditEntries1 = WIC.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditEntries(mInvAudit1.InvAuditID)
                 If Not mInvAuditEntries1 Is Nothing AndAlso mInvAuditEntries1.Count > 0 Then
                     btnShowUPCDetails.Enabled = True
                 Else
@@ -549,7 +549,7 @@ Public Class frmInvAud
             lblUser1.Text = mdicStaffMembers(mInvAudit1.UserId).FullName
         End If
         lblDate1.Text = Format(mInvAudit1.AuditDate, "MM/dd/yyyy")
-        Dim iae As RALRIVEL.Vendor.InvAuditEntry
+        Dim iae As WIC.Vendor.InvAuditEntry
         If Not mInvAuditEntries1 Is Nothing Then
             For Each iae In CType(mInvAuditEntries1, System.Collections.ArrayList)
                 If iae.InvAuditID >= 0 Then DisplayEntryRow_Audit1(iae)
@@ -565,15 +565,15 @@ Public Class frmInvAud
     ''' shelf 4, storage 2, total 6 and UPCCount 2. Price1 keeps the first entry's price. In item
     ''' mode every entry gets its own row. Entries whose item is not in mdicFDIs are not shown.
     ''' </summary>
-    Private Function DisplayEntryRow_Audit1(ByVal iae As RALRIVEL.Vendor.InvAuditEntry) As DataGridViewRow
+    Private Function DisplayEntryRow_Audit1(ByVal iae As WIC.Vendor.InvAuditEntry) As DataGridViewRow
 
         If mdicFDIs.ContainsKey(iae.DistributionItemID) = False Then
             Return Nothing
         End If
 
         Dim dgvr As DataGridViewRow = Nothing
-        Dim di As RALRIVEL.FoodInstruments.FoodDistributionItem
-        di = New RALRIVEL.FoodInstruments.FoodDistributionItem
+        Dim di As WIC.FoodInstruments.FoodDistributionItem
+        di = New WIC.FoodInstruments.FoodDistributionItem
 
         If mInvAudit1.UseUPC = "Y" Then
             For Each dgvrTemp As DataGridViewRow In dgv.Rows
@@ -634,7 +634,7 @@ Public Class frmInvAud
             Next
 
 
-            Dim iae As RALRIVEL.Vendor.InvAuditEntry
+            Dim iae As WIC.Vendor.InvAuditEntry
             For Each iae In mInvAuditEntries2
                 If iae.InvAuditID <> -1 Then
                     DisplayEntryRow_Audit2(iae)
@@ -649,7 +649,7 @@ Public Class frmInvAud
     ''' first-visit row is not shown. Price2 is overwritten by each matching entry, so the last one
     ''' wins.
     ''' </summary>
-    Private Function DisplayEntryRow_Audit2(ByVal iae As RALRIVEL.Vendor.InvAuditEntry) As DataGridViewRow
+    Private Function DisplayEntryRow_Audit2(ByVal iae As WIC.Vendor.InvAuditEntry) As DataGridViewRow
 
         Dim dgvr As DataGridViewRow = Nothing
         For i As Integer = 0 To dgv.Rows.Count - 1
@@ -682,7 +682,7 @@ Public Class frmInvAud
             ' The invoice form is keyed by the first audit, so the audit is saved first if it has
             ' no ID yet.
             If mInvAudit1.InvAuditID = 0 Then
-                mInvAudit1 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit1)
+                mInvAudit1 = WIC.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit1)
             End If
 
             Dim frm As New frmInvAud_Invoices(mInvAudit1, mdicFDIs, mdicUPC, mVendorInfo)
@@ -751,21 +751,21 @@ Public Class frmInvAud
             frm.UPCs = mUPCs
             If mInvAudit1.UseUPC = "Y" Then
                 Dim lstUpcs As New List(Of String)
-                For Each iae As RALRIVEL.Vendor.InvAuditEntry In CType(mInvAuditEntries1, System.Collections.ArrayList)
+                For Each iae As WIC.Vendor.InvAuditEntry In CType(mInvAuditEntries1, System.Collections.ArrayList)
                     lstUpcs.Add(iae.UPCCode)
                 Next
                 frm.ListOfAcceptableUPC = lstUpcs
                 frm.DicUPCByUPC = mdicUPC
             Else
                 Dim lstIds As New List(Of Int64)
-                For Each iae As RALRIVEL.Vendor.InvAuditEntry In CType(mInvAuditEntries1, System.Collections.ArrayList)
+                For Each iae As WIC.Vendor.InvAuditEntry In CType(mInvAuditEntries1, System.Collections.ArrayList)
                     lstIds.Add(iae.DistributionItemID)
                 Next
                 frm.ListOfAcceptableID = lstIds
                 frm.DicFDIByUPC = mdicFDIsByUPC
             End If
             If Not mInvAudit2 Is Nothing AndAlso mInvAudit2.UserId <> "" Then
-                Dim upStaffMember As RALRIVEL.Security.UserProfile = mdicStaffMembers(mInvAudit2.UserId)
+                Dim upStaffMember As WIC.Security.UserProfile = mdicStaffMembers(mInvAudit2.UserId)
                 frm.CurrentVisitingStaffMember = upStaffMember
             End If
             frm.PrimaryInvAuditID = mInvAudit1.InvAuditID
@@ -774,7 +774,7 @@ Public Class frmInvAud
             Dim iResult As System.Windows.Forms.DialogResult = frm.ShowDialog
             If iResult = System.Windows.Forms.DialogResult.OK Then
                 mInvAudit2 = frm.Audit
-                mInvAuditEntries2 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditEntries(mInvAudit2.InvAuditID)
+                mInvAuditEntries2 = WIC.ServiceAgents.Instance.VendorServicesAgent.GetInventoryAuditEntries(mInvAudit2.InvAuditID)
                 DisplayInvAudit2()
                 ' This saves both audit records but not the occurrences.
                 DoSave()
@@ -799,7 +799,7 @@ Public Class frmInvAud
             ' item mode, it keeps only the items shown as grid rows. Column 0 of the service table
             ' must hold that ID.
             If Me.UseUpc Then
-                dsTemp = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.GetInvAuditDatasetForUPCExcelExport
+                dsTemp = WIC.ServiceAgents.Instance.VendorServicesAgent.GetInvAuditDatasetForUPCExcelExport
 
                 ' With an empty grid, the service dataset is exported unfiltered.
                 If dgv.Rows.Count > 0 Then
@@ -828,7 +828,7 @@ Public Class frmInvAud
                 End If
 
             Else
-                dsTemp = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.GetInvAuditDatasetForFoodItemExcelExport
+                dsTemp = WIC.ServiceAgents.Instance.VendorServicesAgent.GetInvAuditDatasetForFoodItemExcelExport
                 If dgv.Rows.Count > 0 Then
                     'remove items that are not included in the revised inventory and restored active dataset
                     Dim lstIncludedIDs As New List(Of Int32)
@@ -858,7 +858,7 @@ Public Class frmInvAud
 
                 Dim iTXT As Integer() = New Integer() {CInt("1")}
 
-                Dim dXl As New RALRIVEL.Windows.Common.DatasetExcelConversion
+                Dim dXl As New WIC.Windows.Common.DatasetExcelConversion
                 ' Columns are 1-based and follow the LoadClassToDataset layout. Column 3 is Price,
                 ' and column 6 gets shelf (D) + storage (E).
                 dXl.Formulas.Add(6, "= d{RowIndex} + e{RowIndex}")
@@ -908,12 +908,12 @@ Public Class frmInvAud
             Dim fieldValue As DataRow = dataTable.NewRow
             If ByUPC Then
                 fieldValue("ID") = entry.UPCCode
-                Dim du As New RALRIVEL.FoodInstruments.UPC
+                Dim du As New WIC.FoodInstruments.UPC
                 du = mUPCs.GetUPCItem(entry.UPCCode)
                 fieldValue("Food_Item") = du.UpcDescription
             Else
                 fieldValue("ID") = entry.DistributionItemID
-                Dim dfdi As New RALRIVEL.FoodInstruments.FoodDistributionItem
+                Dim dfdi As New WIC.FoodInstruments.FoodDistributionItem
                 dfdi = mFDIs.GetFoodDistributionItem(entry.DistributionItemID)
                 fieldValue("Food_Item") = dfdi.Description
             End If
@@ -935,7 +935,7 @@ Public Class frmInvAud
     ''' entries.
     ''' </summary>
     Private Function VerifyOK() As Boolean
-        If FormMode = RALRIVEL.Windows.Common.FormModeTypeEnum.View Then
+        If FormMode = WIC.Windows.Common.FormModeTypeEnum.View Then
             Return True
         End If
         If mInvAuditEntries1 Is Nothing OrElse mInvAuditEntries1.Count = 0 Then
@@ -976,7 +976,7 @@ Public Class frmInvAud
             If Not VerifyOK() Then Exit Sub
 
             ' Occurrences are saved along with the audits only in Edit mode.
-            DoSave(FormMode = RALRIVEL.Windows.Common.FormModeTypeEnum.Edit)
+            DoSave(FormMode = WIC.Windows.Common.FormModeTypeEnum.Edit)
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
@@ -1001,11 +1001,11 @@ Public Class frmInvAud
         If Me.DialogResult <> System.Windows.Forms.DialogResult.Cancel Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         Try
-            If mFormMode = RALRIVEL.Windows.Common.FormModeTypeEnum.Edit Then 'NEVER DELETE IN VIEW MODE!!!!!!!!!!!!!!!!!!!
+            If mFormMode = WIC.Windows.Common.FormModeTypeEnum.Edit Then 'NEVER DELETE IN VIEW MODE!!!!!!!!!!!!!!!!!!!
                 Dim iInvAuditID As Integer = 0
 
                 Dim iInvAuditEntriesCount As Integer = 0
-                Dim OccAct As RALRIVEL.Vendor.Occurence
+                Dim OccAct As WIC.Vendor.Occurence
                 If mStage = 0 Then
                     iInvAuditID = mInvAudit1.InvAuditID
                     iInvAuditEntriesCount = mInvAuditEntries1.Count
@@ -1036,10 +1036,10 @@ Public Class frmInvAud
                     End If
                 End If
                 If iInvAuditID > 0 Then
-                    RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.DeleteInvAudit(0, iInvAuditID)
+                    WIC.ServiceAgents.Instance.VendorServicesAgent.DeleteInvAudit(0, iInvAuditID)
                 End If
                 If OccAct.OccurenceID > 0 Then
-                    RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.DeleteOccurence(OccAct.OccurenceID)
+                    WIC.ServiceAgents.Instance.VendorServicesAgent.DeleteOccurence(OccAct.OccurenceID)
                 End If
 
             End If
@@ -1067,9 +1067,9 @@ Public Class frmInvAud
             End If
             If Not ViewOnly Then 'ONLY AVOID SAVING IF VIEW ALL NORMALLY ONLY DONE IN PDA MODE
                 If Stage = 0 Then
-                    mInvAudit1 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit1)
+                    mInvAudit1 = WIC.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit1)
 
-                    mFirstOccurence = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAuditAndEvent( _
+                    mFirstOccurence = WIC.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAuditAndEvent( _
                                                 Today, _
                                                 "Inventory Audit", _
                                                 mInvAudit1, _
@@ -1077,10 +1077,10 @@ Public Class frmInvAud
                                                 bIsParentEvent)
 
                 Else
-                    mInvAudit1 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit1)
-                    mInvAudit2 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit2)
+                    mInvAudit1 = WIC.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit1)
+                    mInvAudit2 = WIC.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit2)
 
-                    mSecondOccurence = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAuditAndEvent( _
+                    mSecondOccurence = WIC.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAuditAndEvent( _
                                                 Today, _
                                                 "Inventory Audit", _
                                                 mInvAudit2, _
@@ -1094,10 +1094,10 @@ Public Class frmInvAud
         Else
             If Not ViewOnly Then 'ONLY AVOID SAVING IF VIEW ALL NORMALLY ONLY DONE IN PDA MODE
                 If Stage = 0 Then
-                    mInvAudit1 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit1)
+                    mInvAudit1 = WIC.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit1)
                 Else
-                    mInvAudit1 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit1)
-                    mInvAudit2 = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit2)
+                    mInvAudit1 = WIC.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit1)
+                    mInvAudit2 = WIC.ServiceAgents.Instance.VendorServicesAgent.SaveInventoryAudit(mInvAudit2)
                 End If
             End If
         End If
@@ -1110,14 +1110,14 @@ Public Class frmInvAud
         End If
         ' Redemptions are read from the first audit date up to the second audit date, or up to
         ' tomorrow when the second date is unset (DateTime.MinValue).
-        Dim dIFRs As RALRIVEL.FoodInstruments.dsInvAudit_RedeemedFoodInsts = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.GetInvAudit_RedeemedFoods(mVendorInfo.Vendor.VendorId, mInvAudit1.AuditDate, If(mInvAudit2.AuditDate <> Nothing, mInvAudit2.AuditDate.ToShortDateString, Now.AddHours(24).ToShortDateString))
+        Dim dIFRs As WIC.FoodInstruments.dsInvAudit_RedeemedFoodInsts = WIC.ServiceAgents.Instance.VendorServicesAgent.GetInvAudit_RedeemedFoods(mVendorInfo.Vendor.VendorId, mInvAudit1.AuditDate, If(mInvAudit2.AuditDate <> Nothing, mInvAudit2.AuditDate.ToShortDateString, Now.AddHours(24).ToShortDateString))
 
         Dim dicRedeemed As New Dictionary(Of Integer, Decimal)
         Dim dicReceived As New Dictionary(Of Integer, Decimal)
         Dim iDistItemID As Integer
         ' Each DistributionItemID must appear once in RedeemedFoods. Dictionary.Add throws on a
         ' repeat, and the exception reaches the caller's handler.
-        For Each item As RALRIVEL.FoodInstruments.dsInvAudit_RedeemedFoodInsts.RedeemedFoodsRow In dIFRs.RedeemedFoods.Rows
+        For Each item As WIC.FoodInstruments.dsInvAudit_RedeemedFoodInsts.RedeemedFoodsRow In dIFRs.RedeemedFoods.Rows
             dicRedeemed.Add(item.DistributionItemID, item.Redeemed)
             dicReceived.Add(item.DistributionItemID, CType(item.Received, Decimal))
         Next
@@ -1155,13 +1155,13 @@ Public Class frmInvAud
         mdicUPCsOriginal.Clear()
         If FormMode <> FormModeTypeEnum.View Then
             mFDIs = GetActiveFoodDistributionItems()
-            mUPCs = RALRIVEL.ServiceAgents.Instance.VendorServicesAgent.GetAllUPCsWithDI
+            mUPCs = WIC.ServiceAgents.Instance.VendorServicesAgent.GetAllUPCsWithDI
         Else
             Dim trans As New DRALENIA.BPDS.DataAccess.Translator
             Dim strXML As String
-            strXML = RALRIVEL.ServiceAgents.ServiceInstance.FoodInstrumentServices.GetFoodDistributionItems()
+            strXML = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.GetFoodDistributionItems()
             trans.fromXML(strXML, mFDIs)
-            strXML = RALRIVEL.ServiceAgents.ServiceInstance.FoodInstrumentServices.GetAllUPCs()
+            strXML = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.GetAllUPCs()
             trans.fromXML(strXML, mUPCs)
             trans = Nothing
 
@@ -1169,7 +1169,7 @@ Public Class frmInvAud
 
         If mInvAudit1.UseUPC = "Y" Then
             mlstUpcsInUse.Clear()
-            For Each iae As RALRIVEL.Vendor.InvAuditEntry In CType(mInvAuditEntries1, System.Collections.ArrayList)
+            For Each iae As WIC.Vendor.InvAuditEntry In CType(mInvAuditEntries1, System.Collections.ArrayList)
                 mlstUpcsInUse.Add(iae.UPCCode)
             Next
             mdicUPC.Clear()
@@ -1177,7 +1177,7 @@ Public Class frmInvAud
             Dim listUPCdis As New List(Of Int32)
             ' A UpcCd must appear only once in mUPCs, because mdicUPC.Add throws on a repeated
             ' key.
-            For Each upc As RALRIVEL.FoodInstruments.UPC In CType(mUPCs, System.Collections.ArrayList)
+            For Each upc As WIC.FoodInstruments.UPC In CType(mUPCs, System.Collections.ArrayList)
                 'Only add active (ityped as inventory audit becuase we allow those with existing 
                 'items but not active ones to be added
                 If upc.IsIncludeInInventoryAudit OrElse mlstUpcsInUse.Contains(upc.UpcCd) Then
@@ -1186,14 +1186,14 @@ Public Class frmInvAud
                 End If
             Next
             ' In UPC mode, mdicFDIs holds only the items that have at least one UPC kept above.
-            For Each fdi As RALRIVEL.FoodInstruments.FoodDistributionItem In CType(mFDIs, System.Collections.ArrayList)
+            For Each fdi As WIC.FoodInstruments.FoodDistributionItem In CType(mFDIs, System.Collections.ArrayList)
                 If listUPCdis.Contains(fdi.DistributionItemId) Then
                     mdicFDIs.Add(fdi.DistributionItemId, fdi)
                 End If
             Next
             ' mdicUPCsOriginal and mdicFDIsByUPC hold only UPCs currently flagged for inventory
             ' audit, not UPCs kept only because they are in use.
-            For Each upc As RALRIVEL.FoodInstruments.UPC In CType(mUPCs, System.Collections.ArrayList)
+            For Each upc As WIC.FoodInstruments.UPC In CType(mUPCs, System.Collections.ArrayList)
                 If upc.IsIncludeInInventoryAudit Then
                     mdicUPCsOriginal.Add(upc.UpcCd)
                     If mdicFDIs.ContainsKey(upc.DistributionItemID) _
@@ -1206,8 +1206,8 @@ Public Class frmInvAud
             ' UPCs already in the first audit but no longer flagged are listed, so the entry form
             ' can tell them apart.
             If Not mInvAudit1 Is Nothing AndAlso Not mInvAuditEntries1 Is Nothing Then
-                For Each iae As RALRIVEL.Vendor.InvAuditEntry In mInvAuditEntries1
-                    Dim du As New RALRIVEL.FoodInstruments.UPC
+                For Each iae As WIC.Vendor.InvAuditEntry In mInvAuditEntries1
+                    Dim du As New WIC.FoodInstruments.UPC
                     du = mUPCs.GetUPCItem(iae.UPCCode)
                     If Not du Is Nothing AndAlso du.IsIncludeInInventoryAudit = False Then
                         mdicNotCurrentlyInAudit.Add(iae.UPCCode)
@@ -1219,7 +1219,7 @@ Public Class frmInvAud
             ' when that item is missing from mFDIs and the UPC is not in use.
             Dim intDicIndex As Int32
             For intDicIndex = mdicUPC.Count - 1 To 0 Step -1
-                Dim upc As RALRIVEL.FoodInstruments.UPC = mdicUPC.Values(intDicIndex)
+                Dim upc As WIC.FoodInstruments.UPC = mdicUPC.Values(intDicIndex)
                 If Not mdicFDIs.ContainsKey(upc.DistributionItemID) _
                     AndAlso Not mlstUpcsInUse.Contains(upc.UpcCd) Then
                     mdicUPC.Remove(upc.UpcCd)
@@ -1229,7 +1229,7 @@ Public Class frmInvAud
         Else
             ' In item mode, mdicFDIs holds the flagged items plus any item already in the first
             ' audit, even if it is no longer flagged.
-            For Each di As RALRIVEL.FoodInstruments.FoodDistributionItem In CType(mFDIs, System.Collections.ArrayList)
+            For Each di As WIC.FoodInstruments.FoodDistributionItem In CType(mFDIs, System.Collections.ArrayList)
                 If di.IsIncludeInInventoryAudit = True Then
                     mdicFDIs.Add(di.DistributionItemId, di)
                     mdicFDIsOriginal.Add(di.DistributionItemId)
@@ -1237,8 +1237,8 @@ Public Class frmInvAud
             Next
 
             If Not mInvAudit1 Is Nothing AndAlso Not mInvAuditEntries1 Is Nothing Then
-                For Each iae As RALRIVEL.Vendor.InvAuditEntry In mInvAuditEntries1
-                    Dim dfdi As New RALRIVEL.FoodInstruments.FoodDistributionItem
+                For Each iae As WIC.Vendor.InvAuditEntry In mInvAuditEntries1
+                    Dim dfdi As New WIC.FoodInstruments.FoodDistributionItem
                     dfdi = mFDIs.GetFoodDistributionItem(iae.DistributionItemID)
                     If Not dfdi Is Nothing Then
                         If dfdi.IsIncludeInInventoryAudit = False Then
@@ -1254,7 +1254,7 @@ Public Class frmInvAud
             End If
 
             ' Each UPC maps to its item; when a UPC code repeats, the first one seen is kept.
-            For Each upc As RALRIVEL.FoodInstruments.UPC In CType(mUPCs, System.Collections.ArrayList)
+            For Each upc As WIC.FoodInstruments.UPC In CType(mUPCs, System.Collections.ArrayList)
                 If mdicFDIs.ContainsKey(upc.DistributionItemID) Then
                     If mdicFDIsByUPC.ContainsKey(upc.UpcCd) = False Then
                         mdicFDIsByUPC.Add(upc.UpcCd, mdicFDIs(upc.DistributionItemID))
@@ -1266,9 +1266,9 @@ Public Class frmInvAud
 
     End Sub
 
-    Private Function GetActiveFoodDistributionItems() As RALRIVEL.FoodInstruments.FooddistributionItems
-        Dim dis As RALRIVEL.FoodInstruments.FooddistributionItems
-        dis = RALRIVEL.ServiceAgents.Instance.FoodInstrumentServiceAgent.GetAllActiveFoodDistributionItems
+    Private Function GetActiveFoodDistributionItems() As WIC.FoodInstruments.FooddistributionItems
+        Dim dis As WIC.FoodInstruments.FooddistributionItems
+        dis = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent.GetAllActiveFoodDistributionItems
         Return dis
     End Function
 
@@ -1289,12 +1289,12 @@ Public Class frmInvAud
 
     Private Sub LoadStaffMembers()
         Try
-            Dim sXML As String = RALRIVEL.ServiceAgents.ServiceInstance.SecurityServices.GetUserProfiles()
-            Dim uups As New RALRIVEL.Security.UserProfiles
+            Dim sXML As String = WIC.ServiceAgents.ServiceInstance.SecurityServices.GetUserProfiles()
+            Dim uups As New WIC.Security.UserProfiles
             Dim tran As New DRALENIA.BPDS.DataAccess.Translator
             tran.fromXML(sXML, uups)
             mdicStaffMembers.Clear()
-            For Each up As RALRIVEL.Security.UserProfile In uups
+            For Each up As WIC.Security.UserProfile In uups
                 ' Each UserId must be unique, or Add throws. Errors here are reported but not
                 ' rethrown, so loading continues.
                 mdicStaffMembers.Add(up.UserId, up)
@@ -1336,7 +1336,7 @@ Public Class frmInvAud
     End Sub
 
     Private Sub SetupGrid()
-        RALRIVEL.Windows.Common.DgvColDescription.Setup(dgv, GetType(dgvCols), True, False, True)
+        WIC.Windows.Common.DgvColDescription.Setup(dgv, GetType(dgvCols), True, False, True)
     End Sub
 
     ''' <summary>

@@ -1,5 +1,5 @@
 Imports WIC.Windows.Vendor
-Namespace Global.RALRIVEL.Windows.Vendor
+Namespace Global.WIC.Windows.Vendor
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frmLettersSentSummary
     Inherits DRALENIA.BPDS.Windows.Forms.Form
 
@@ -11,23 +11,23 @@ Namespace Global.RALRIVEL.Windows.Vendor
         MyBase.Dispose(disposing)
     End Sub
     Friend WithEvents btnCancel As System.Windows.Forms.Button
-    Friend WithEvents lblLetterValue As RALRIVEL.Windows.Common.ValueLabelControl
-    Friend WithEvents lblLettersPrinted As RALRIVEL.Windows.Common.LabelControl
-    Friend WithEvents lblLettersPrintedValue As RALRIVEL.Windows.Common.ValueLabelControl
-    Friend WithEvents lblLabelsPrintedValue As RALRIVEL.Windows.Common.ValueLabelControl
-    Friend WithEvents lblEmailsSentValue As RALRIVEL.Windows.Common.ValueLabelControl
-    Friend WithEvents lblFaxesSentValue As RALRIVEL.Windows.Common.ValueLabelControl
-    Friend WithEvents lblLabelsPrinted As RALRIVEL.Windows.Common.LabelControl
-    Friend WithEvents lblEmailsSent As RALRIVEL.Windows.Common.LabelControl
-    Friend WithEvents lblLetter As RALRIVEL.Windows.Common.LabelControl
-    Friend WithEvents lblFaxesSent As RALRIVEL.Windows.Common.LabelControl
-    Friend WithEvents lblEventsRecorded As RALRIVEL.Windows.Common.LabelControl
-    Friend WithEvents lblEventsRecordedValue As RALRIVEL.Windows.Common.ValueLabelControl
-    Friend WithEvents lblRecipient As RALRIVEL.Windows.Common.LabelControl
-    Friend WithEvents lblRecipientsValue As RALRIVEL.Windows.Common.ValueLabelControl
-    Friend WithEvents lblSummary As RALRIVEL.Windows.Common.LabelControl
-    Friend WithEvents lbExceptionsRecordedValue As RALRIVEL.Windows.Common.ValueLabelControl
-    Friend WithEvents lblExceptionsRecorded As RALRIVEL.Windows.Common.LabelControl
+    Friend WithEvents lblLetterValue As WIC.Windows.Common.ValueLabelControl
+    Friend WithEvents lblLettersPrinted As WIC.Windows.Common.LabelControl
+    Friend WithEvents lblLettersPrintedValue As WIC.Windows.Common.ValueLabelControl
+    Friend WithEvents lblLabelsPrintedValue As WIC.Windows.Common.ValueLabelControl
+    Friend WithEvents lblEmailsSentValue As WIC.Windows.Common.ValueLabelControl
+    Friend WithEvents lblFaxesSentValue As WIC.Windows.Common.ValueLabelControl
+    Friend WithEvents lblLabelsPrinted As WIC.Windows.Common.LabelControl
+    Friend WithEvents lblEmailsSent As WIC.Windows.Common.LabelControl
+    Friend WithEvents lblLetter As WIC.Windows.Common.LabelControl
+    Friend WithEvents lblFaxesSent As WIC.Windows.Common.LabelControl
+    Friend WithEvents lblEventsRecorded As WIC.Windows.Common.LabelControl
+    Friend WithEvents lblEventsRecordedValue As WIC.Windows.Common.ValueLabelControl
+    Friend WithEvents lblRecipient As WIC.Windows.Common.LabelControl
+    Friend WithEvents lblRecipientsValue As WIC.Windows.Common.ValueLabelControl
+    Friend WithEvents lblSummary As WIC.Windows.Common.LabelControl
+    Friend WithEvents lbExceptionsRecordedValue As WIC.Windows.Common.ValueLabelControl
+    Friend WithEvents lblExceptionsRecorded As WIC.Windows.Common.LabelControl
     Friend WithEvents btnExceptionDetails As System.Windows.Forms.Button
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
 
@@ -41,23 +41,23 @@ Namespace Global.RALRIVEL.Windows.Vendor
     Private Sub InitializeComponent()
         Me.btnCancel = New System.Windows.Forms.Button
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
-        Me.lblRecipientsValue = New RALRIVEL.Windows.Common.ValueLabelControl
-        Me.lblLetterValue = New RALRIVEL.Windows.Common.ValueLabelControl
-        Me.lblLettersPrinted = New RALRIVEL.Windows.Common.LabelControl
-        Me.lblLettersPrintedValue = New RALRIVEL.Windows.Common.ValueLabelControl
-        Me.lblLabelsPrintedValue = New RALRIVEL.Windows.Common.ValueLabelControl
-        Me.lblEmailsSentValue = New RALRIVEL.Windows.Common.ValueLabelControl
-        Me.lblFaxesSentValue = New RALRIVEL.Windows.Common.ValueLabelControl
-        Me.lblLabelsPrinted = New RALRIVEL.Windows.Common.LabelControl
-        Me.lblEmailsSent = New RALRIVEL.Windows.Common.LabelControl
-        Me.lblLetter = New RALRIVEL.Windows.Common.LabelControl
-        Me.lblFaxesSent = New RALRIVEL.Windows.Common.LabelControl
-        Me.lblEventsRecorded = New RALRIVEL.Windows.Common.LabelControl
-        Me.lblEventsRecordedValue = New RALRIVEL.Windows.Common.ValueLabelControl
-        Me.lblRecipient = New RALRIVEL.Windows.Common.LabelControl
-        Me.lblSummary = New RALRIVEL.Windows.Common.LabelControl
-        Me.lbExceptionsRecordedValue = New RALRIVEL.Windows.Common.ValueLabelControl
-        Me.lblExceptionsRecorded = New RALRIVEL.Windows.Common.LabelControl
+        Me.lblRecipientsValue = New WIC.Windows.Common.ValueLabelControl
+        Me.lblLetterValue = New WIC.Windows.Common.ValueLabelControl
+        Me.lblLettersPrinted = New WIC.Windows.Common.LabelControl
+        Me.lblLettersPrintedValue = New WIC.Windows.Common.ValueLabelControl
+        Me.lblLabelsPrintedValue = New WIC.Windows.Common.ValueLabelControl
+        Me.lblEmailsSentValue = New WIC.Windows.Common.ValueLabelControl
+        Me.lblFaxesSentValue = New WIC.Windows.Common.ValueLabelControl
+        Me.lblLabelsPrinted = New WIC.Windows.Common.LabelControl
+        Me.lblEmailsSent = New WIC.Windows.Common.LabelControl
+        Me.lblLetter = New WIC.Windows.Common.LabelControl
+        Me.lblFaxesSent = New WIC.Windows.Common.LabelControl
+        Me.lblEventsRecorded = New WIC.Windows.Common.LabelControl
+        Me.lblEventsRecordedValue = New WIC.Windows.Common.ValueLabelControl
+        Me.lblRecipient = New WIC.Windows.Common.LabelControl
+        Me.lblSummary = New WIC.Windows.Common.LabelControl
+        Me.lbExceptionsRecordedValue = New WIC.Windows.Common.ValueLabelControl
+        Me.lblExceptionsRecorded = New WIC.Windows.Common.LabelControl
         Me.btnExceptionDetails = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '

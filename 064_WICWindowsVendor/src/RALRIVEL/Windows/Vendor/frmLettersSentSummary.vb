@@ -1,6 +1,6 @@
 Imports WIC.Windows.Vendor
-Imports RALRIVEL.Common.HelpIntegration
-Namespace Global.RALRIVEL.Windows.Vendor
+Imports WIC.Common.HelpIntegration
+Namespace Global.WIC.Windows.Vendor
 Public Class frmLettersSentSummary
 #Region " Member Variables "
 

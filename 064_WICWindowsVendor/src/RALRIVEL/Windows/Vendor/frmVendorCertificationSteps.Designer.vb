@@ -1,5 +1,5 @@
 Imports WIC.Windows.Vendor
-Namespace Global.RALRIVEL.Windows.Vendor
+Namespace Global.WIC.Windows.Vendor
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmVendorCertificationSteps
     Inherits DRALENIA.BPDS.Windows.Forms.Form
@@ -35,7 +35,7 @@ Partial Class frmVendorCertificationSteps
         Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.dgvActivities = New RALRIVEL.Windows.Common.EditableDataGridView
+        Me.dgvActivities = New WIC.Windows.Common.EditableDataGridView
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
@@ -239,7 +239,7 @@ Partial Class frmVendorCertificationSteps
 
     End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents dgvActivities As RALRIVEL.Windows.Common.EditableDataGridView
+    Friend WithEvents dgvActivities As WIC.Windows.Common.EditableDataGridView
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider

@@ -1,20 +1,20 @@
 Imports WIC.Windows.Vendor
-Imports RALRIVEL
-Imports RALRIVEL.LocalCache
-Imports RALRIVEL.Common.ResourceManager
-Imports RALRIVEL.Common.Utilities
-Imports RALRIVEL.Shared
-Imports RALRIVEL.Shared.Security
-Imports RALRIVEL.Security
-Imports RALRIVEL.ServiceAgents
-Imports RALRIVEL.Windows.Common
+Imports WIC
+Imports WIC.LocalCache
+Imports WIC.Common.ResourceManager
+Imports WIC.Common.Utilities
+Imports WIC.Shared
+Imports WIC.Shared.Security
+Imports WIC.Security
+Imports WIC.ServiceAgents
+Imports WIC.Windows.Common
 Imports DRALENIA.BPDS.Windows
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.Utilities.Constants
 Imports DRALENIA.BPDS.DataAccess
-Imports RALRIVEL.Vendor
+Imports WIC.Vendor
 
-Namespace Global.RALRIVEL.Windows.Vendor
+Namespace Global.WIC.Windows.Vendor
 Public Class frmVendorCertificationSteps
 
 #Region "Class Properties"
@@ -57,7 +57,7 @@ Public Class frmVendorCertificationSteps
 
     Private Sub frmActivities_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Icon = RALRIVEL.Common.ResourceManager.Icons(IconResourceLocatorTypeEnum.VendorForm)
+            Icon = WIC.Common.ResourceManager.Icons(IconResourceLocatorTypeEnum.VendorForm)
 
             HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & "..\help\Vendor.chm"
             HelpProvider1.SetHelpNavigator(Me, HelpNavigator.TopicId)
@@ -72,7 +72,7 @@ Public Class frmVendorCertificationSteps
             PopulateEvents()
             PopulateFollowups()
 
-            Dim dsActivity As DataSet = ServiceInstance.VendorServices.GetVendorCertificationSteps
+            Dim dsActivity As DataSet = ServiceAgents.ServiceInstance.VendorServices.GetVendorCertificationSteps
 
             For table As Integer = 0 To dsActivity.Tables.Count - 1
 
@@ -167,7 +167,7 @@ Public Class frmVendorCertificationSteps
 
                 If dgvActivities.Rows.Count > e.RowIndex Then
                     If Not IsDBNull(dgvActivities.CurrentRow.Cells(colInUse.Index).Value) AndAlso Boolean.Parse(CStr(dgvActivities.CurrentRow.Cells(colInUse.Index).Value)) Then
-                        MsgBox(String.Format(RALRIVEL.Common.ResourceManager.EditStrings(RALRIVEL.Common.ResourceManager.EditErrorMessagesTypeEnum.CannotDeleteInUse), "Authorization Step"), MsgBoxStyle.Information, Me.Text)
+                        MsgBox(String.Format(WIC.Common.ResourceManager.EditStrings(WIC.Common.ResourceManager.EditErrorMessagesTypeEnum.CannotDeleteInUse), "Authorization Step"), MsgBoxStyle.Information, Me.Text)
                         Exit Sub
                     End If
                     If MsgBox("Are you sure you want to delete the selected Authorization Step?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, Me.Text) = MsgBoxResult.No Then
@@ -330,7 +330,7 @@ Public Class frmVendorCertificationSteps
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Try
             If Not ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Write, FeatureTypeEnum.AuthorizationStepsList) Then
-                MsgBox(String.Format(RALRIVEL.Common.ResourceManager.PermissionStrings(PermissionErrorMessagesTypeEnum.CannotDoThis), "add, edit, or delete", "Authorization Steps"), MsgBoxStyle.Exclamation, Me.Text)
+                MsgBox(String.Format(WIC.Common.ResourceManager.PermissionStrings(PermissionErrorMessagesTypeEnum.CannotDoThis), "add, edit, or delete", "Authorization Steps"), MsgBoxStyle.Exclamation, Me.Text)
                 Exit Sub
             End If
 
@@ -367,7 +367,7 @@ Public Class frmVendorCertificationSteps
             If Not IsNothing(ds) Then
                 Dim sw As New IO.StringWriter
                 ds.WriteXml(sw, XmlWriteMode.DiffGram)
-                ServiceInstance.VendorServices.SaveVendorCertificationSteps(sw.ToString)
+                ServiceAgents.ServiceInstance.VendorServices.SaveVendorCertificationSteps(sw.ToString)
             End If
 
             DialogResult = System.Windows.Forms.DialogResult.OK
