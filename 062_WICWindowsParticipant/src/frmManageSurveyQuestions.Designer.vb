@@ -1,0 +1,87 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmManageSurveyQuestions
+    Inherits WIC.Windows.Common.BaseForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents lvwQuestions As System.Windows.Forms.ListView
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents btnEdit As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lvwQuestions = New System.Windows.Forms.ListView
+        Me.btnAdd = New System.Windows.Forms.Button
+        Me.btnEdit = New System.Windows.Forms.Button
+        Me.btnClose = New System.Windows.Forms.Button
+        Me.SuspendLayout()
+        '
+        'lvwQuestions
+        '
+        Me.lvwQuestions.Columns.Add("Question", 300)
+        Me.lvwQuestions.Columns.Add("Category", 80)
+        Me.lvwQuestions.Columns.Add("Position", 60)
+        Me.lvwQuestions.Columns.Add("Required", 60)
+        Me.lvwQuestions.FullRowSelect = True
+        Me.lvwQuestions.HideSelection = False
+        Me.lvwQuestions.Location = New System.Drawing.Point(12, 12)
+        Me.lvwQuestions.MultiSelect = False
+        Me.lvwQuestions.Name = "lvwQuestions"
+        Me.lvwQuestions.Size = New System.Drawing.Size(520, 260)
+        Me.lvwQuestions.TabIndex = 0
+        Me.lvwQuestions.View = System.Windows.Forms.View.Details
+        '
+        'btnAdd
+        '
+        Me.btnAdd.Location = New System.Drawing.Point(295, 282)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(75, 23)
+        Me.btnAdd.TabIndex = 1
+        Me.btnAdd.Text = "&Add"
+        '
+        'btnEdit
+        '
+        Me.btnEdit.Location = New System.Drawing.Point(376, 282)
+        Me.btnEdit.Name = "btnEdit"
+        Me.btnEdit.Size = New System.Drawing.Size(75, 23)
+        Me.btnEdit.TabIndex = 2
+        Me.btnEdit.Text = "&Edit"
+        '
+        'btnClose
+        '
+        Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnClose.Location = New System.Drawing.Point(457, 282)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(75, 23)
+        Me.btnClose.TabIndex = 3
+        Me.btnClose.Text = "&Close"
+        '
+        'frmManageSurveyQuestions
+        '
+        Me.CancelButton = Me.btnClose
+        Me.ClientSize = New System.Drawing.Size(544, 317)
+        Me.Controls.Add(Me.lvwQuestions)
+        Me.Controls.Add(Me.btnAdd)
+        Me.Controls.Add(Me.btnEdit)
+        Me.Controls.Add(Me.btnClose)
+        Me.Name = "frmManageSurveyQuestions"
+        Me.Text = "Survey Questions"
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

@@ -1,0 +1,116 @@
+Imports DRALENIA.BPDS
+Imports WIC.Participant
+Imports WIC.Windows.Common
+Imports WIC.Security
+
+''' <summary>
+''' Lists the survey questions and opens frmManageSurveyQuestion to add, edit or view one: the
+''' state use questions under FeatureTypeEnum.RefUtil (reference utility), the local use questions
+''' of the signed-in staff member's agency under FeatureTypeEnum.AppAdmin (system administration).
+''' </summary>
+Public Class frmManageSurveyQuestions
+    Inherits BaseForm
+
+    Private mQuestions As BusinessObjectCollection
+
+    Public Sub New(ByVal FeatureType As FeatureTypeEnum, ByVal AccessVerb As AccessVerb)
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        If (Not Me.DesignMode) Then
+            Me.FeatureType = FeatureType
+            Me.RequestedAccess = AccessVerb
+            Me.OnCheckAccess()
+        End If
+    End Sub
+
+#Region "Private Methods"
+
+    Private ReadOnly Property IsStateQuestions() As Boolean
+        Get
+            Return Me.FeatureType = FeatureTypeEnum.RefUtil
+        End Get
+    End Property
+
+    Private Sub LoadQuestions()
+        Dim manager As New ParticipantManager
+        If IsStateQuestions Then
+            mQuestions = manager.GetStateUseCaptions()
+        Else
+            mQuestions = manager.GetLocalUseCaptions(WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId)
+        End If
+
+        lvwQuestions.Items.Clear()
+        For Each question As UseCaption In mQuestions
+            Dim item As New ListViewItem(question.Description)
+            item.SubItems.Add(question.WicStatus)
+            item.SubItems.Add(If(question.IsInUse, CStr(question.Ordinalposition), String.Empty))
+            item.SubItems.Add(question.Required)
+            item.Tag = question
+            lvwQuestions.Items.Add(item)
+        Next
+    End Sub
+
+    Private Sub ShowQuestion(ByVal question As UseCaption, ByVal access As AccessVerb)
+        Using frm As New frmManageSurveyQuestion(Me.FeatureType, access, Me.Icon, mQuestions, question)
+            If frm.ShowDialog(Me) = DialogResult.OK Then
+                Dim manager As New ParticipantManager
+                If IsStateQuestions Then
+                    manager.SaveStateUseCaption(CType(question, StateUseCaption))
+                Else
+                    manager.SaveLocalUseCaption(CType(question, LocalUseCaption))
+                End If
+                LoadQuestions()
+            End If
+        End Using
+    End Sub
+
+#End Region
+
+#Region "Event Handlers"
+
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        MyBase.OnLoad(e)
+        Try
+            Me.Text = If(IsStateQuestions, "State Use Questions", "Local Use Questions")
+            btnAdd.Enabled = CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Add, Me.FeatureType)
+            LoadQuestions()
+        Catch ex As Exception
+            Me.HandleException(ex, Me.Text)
+        End Try
+    End Sub
+
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        Try
+            Dim question As UseCaption
+            If IsStateQuestions Then
+                question = New StateUseCaption
+            Else
+                question = New LocalUseCaption
+                question.AgencyId = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
+            End If
+            ShowQuestion(question, AccessVerb.Add)
+        Catch ex As Exception
+            Me.HandleException(ex, Me.Text)
+        End Try
+    End Sub
+
+    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click, lvwQuestions.DoubleClick
+        Try
+            If lvwQuestions.SelectedItems.Count = 0 Then Return
+            Dim access As AccessVerb = If(CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Edit, Me.FeatureType), AccessVerb.Edit, AccessVerb.View)
+            ShowQuestion(CType(lvwQuestions.SelectedItems(0).Tag, UseCaption), access)
+        Catch ex As Exception
+            Me.HandleException(ex, Me.Text)
+        End Try
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+#End Region
+
+End Class
