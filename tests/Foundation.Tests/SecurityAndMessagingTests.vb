@@ -76,4 +76,14 @@ Public Class MemoryMappedCacheTests
         Assert.Throws(Of ArgumentNullException)(Sub() cache.Assign("1234567", Nothing))
     End Sub
 
+    <Fact>
+    Public Sub AnAssignedObjectIsReadBackUntilItIsRemoved()
+        Dim cache As New MemoryMappedCache.Cache("TestCache" & Process.GetCurrentProcess().Id)
+        cache.Assign("session", "clinic1")
+        cache.Assign("session", "clinic2")
+        Assert.Equal("clinic2", cache.Contents("session"))
+        cache.Remove("session")
+        Assert.Null(cache.Contents("session"))
+    End Sub
+
 End Class
