@@ -35,4 +35,23 @@ Public Class ApplicationManagerTests
         Assert.Equal(80, New ApplicationManager().DaysUntilUserMustChangePassword("clerk3", 90))
     End Sub
 
+    <Fact>
+    Public Sub TheLockOutAfterTheLastFailedAttemptLastsTheSettingsMinutes()
+        AddUser("clerk4", Today.AddYears(1))
+        Dim security As New WIC.Security.SecurityManager
+        ' What the session manager saves when the failed attempts reach LockoutAfterAttempts.
+        Dim profile As WIC.Security.UserProfile = security.GetUserProfile("clerk4")
+        profile.IsLockedOut = True
+        profile.SetLockedOutDtTm = True
+        Call New ApplicationManager().SaveUserProfile(profile)
+
+        profile = security.GetUserProfile("clerk4")
+        Assert.True(profile.IsLockedOut)
+        Assert.Equal(15, profile.LockedOutMinutesLeft)
+
+        mServer.NewHelper().ExecuteNonQuery("UPDATE USERPROFILE SET LOCKEDOUTDTTM = '" & Now.AddMinutes(-16).ToString("MM/dd/yyyy HH:mm:ss") & "' WHERE USERID = 'clerk4'")
+        Assert.False(security.GetUserProfile("clerk4").IsLockedOut)
+        Assert.False(security.GetUserProfile("clerk4").IsLockedOut)
+    End Sub
+
 End Class
