@@ -55,6 +55,7 @@ Partial Public Class CheckProcess
         ibrDuplicateBenefitDates
         ibrIsValidBenefitWithWarning
         ibrBloodWorkRequired
+        BenefitsExist = ibrAllBenefitsAlreadyIssued
     End Enum
 
     Public Enum IssuanceTypeEnum

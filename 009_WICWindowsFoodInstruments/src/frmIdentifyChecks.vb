@@ -22,6 +22,8 @@ Partial Public Class frmIdentifyChecks
         Void
         LostStolen
         CustodyChange
+        MarkLostStolen = LostStolen
+        ReprintCustodyChange = CustodyChange
     End Enum
 #End Region
 

@@ -150,7 +150,7 @@ Partial Public Class frmParticipantFolder
                         Using fScanResults As New WIC.Windows.Common.frmScanDocument(WIC.Common.ResourceManager.Icons(ResourceManager.IconResourceLocatorTypeEnum.DocumentImageScan), "Scan a Document", WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.WIC, helpNamespaceMode), "Clinic\Scan_a_Document_SCREEN.htm", CType(WIC.ServiceAgents.Instance.SystemServicesAgent.GetMaxRequestLength(32768) * 0.75, Int64), False)
                             fScanResults.rdoGrayScaleQuality.Checked = True
                             fScanResults.UseSinglePageMode = True
-                            If fScanResults.ShowDialog = Windows.Forms.DialogResult.OK Then
+                            If fScanResults.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                                 Using fScannedDocInfo As New frmScannedDocumentInformation
                                     fScannedDocInfo.Icon = WIC.Common.ResourceManager.Icons(ResourceManager.IconResourceLocatorTypeEnum.ScannedDocument)
                                     ' The scanned bytes go to a temporary .tif file so the
@@ -211,7 +211,7 @@ Partial Public Class frmParticipantFolder
                     Dim fIdentifyChecks As New WIC.Windows.FoodInstruments.frmIdentifyChecks
                     fIdentifyChecks.Mode = WIC.Windows.FoodInstruments.frmIdentifyChecks.ModeEnum.Void
                     fIdentifyChecks.HouseholdId = mParticipant.Member.HouseholdId
-                    If fIdentifyChecks.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    If fIdentifyChecks.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                         LoadFIHistory()
                     End If
                     ' A form shown with ShowDialog is not disposed when it closes, so it is
@@ -239,7 +239,7 @@ Partial Public Class frmParticipantFolder
                     Dim fIdentifyChecks As New WIC.Windows.FoodInstruments.frmIdentifyChecks
                     fIdentifyChecks.Mode = WIC.Windows.FoodInstruments.frmIdentifyChecks.ModeEnum.MarkLostStolen
                     fIdentifyChecks.HouseholdId = mParticipant.Member.HouseholdId
-                    If fIdentifyChecks.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    If fIdentifyChecks.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                         LoadFIHistory()
                     End If
                     fIdentifyChecks.Dispose()
@@ -308,7 +308,7 @@ Partial Public Class frmParticipantFolder
                 ' The dialog is shown only when the form loaded successfully. Its result is not
                 ' acted on.
                 If frmAddReplaceSet.LoadFormOK Then
-                    If frmAddReplaceSet.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    If frmAddReplaceSet.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
                     End If
                 End If
@@ -510,7 +510,7 @@ Partial Public Class frmParticipantFolder
                             .ShowDialog(Me)
                             ' Any result other than OK counts as failed communication, including
                             ' closing the dialog.
-                            If Not .DialogResult = Windows.Forms.DialogResult.OK Then
+                            If Not .DialogResult = System.Windows.Forms.DialogResult.OK Then
                                 '  If we cannot communicate with the EBT System than we will still allow the clinic change to go through in non EBT mode
                                 'as the clinic locations do not need to be synched at this particular time
                                 mEbtCommunicationFailed = True
@@ -563,7 +563,7 @@ Partial Public Class frmParticipantFolder
         Catch ex As Exception
             ' On any failure, the error is logged, the user is told, and the form is hidden before
             ' HandleException runs.
-            Logger.Write(ex.Message)
+            WIC.Common.Logger.Write(ex.Message)
             MessageBox.Show("There was an error getting the Participant data.  Please call the help desk.", "Error Getting Participant Data", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Me.Hide()
             HandleException(ex, Me.Text)

@@ -34,7 +34,7 @@ Partial Public Class frmParticipantFolder
     ''' duplicates, applies updates and shows alerts, then sets up controls and menus and makes the
     ''' folder visible. Any user cancel closes the folder.
     ''' </summary>
-    Sub LocalBackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles LocalBackgroundWorker.RunWorkerCompleted
+    Sub LocalBackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles LocalBackgroundWorker.RunWorkerCompleted
 
         Try
             'Used for the member alert pop up

@@ -334,7 +334,7 @@ Partial Public Class frmParticipantFolder
         Dim ResourceManager As MemoryMappedCache.Cache
 
         Try
-            Logger.Write("PF Load - Start")
+            WIC.Common.Logger.Write("PF Load - Start")
 
             ResourceManager = New MemoryMappedCache.Cache("SpiritCache")
             ' Reading Me.Handle forces the window handle to be created. That handle is registered
@@ -457,7 +457,7 @@ Partial Public Class frmParticipantFolder
         End Try
 
         ' This is logged even when load failed.
-        Logger.Write("PF Load - Done")
+        WIC.Common.Logger.Write("PF Load - Done")
 
     End Sub
 

@@ -156,7 +156,7 @@ Partial Public Class frmParticipantFolder
                                     Else
                                         ctlNutritionContact.IsViewOnly = True
                                     End If
-                                    If ApplicationMode = ApplicationModeType.OnLineMode Then
+                                    If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.OnLineMode Then
                                         If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Change, FeatureTypeEnum.NutritionEducation) Then
                                             ctlNutritionContact.IsViewOnly = True
                                             ctlNutritionContact.EnableControls(True)

@@ -706,7 +706,7 @@ mParticipant.Child.IsCurrentlyBreastfed AndAlso _
     End Sub
 
     Private Sub mMIMETOPreferences_Log(ByVal sLog As String) Handles mMIMETOPreferences.Log
-        Logger.Write(sLog)
+        WIC.Common.Logger.Write(sLog)
     End Sub
 
     Private Sub CtlHealthInformation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CtlHealthInformation.Load

@@ -25,11 +25,6 @@ Partial Public Class frmParticipantFolder
 #Region "Properties"
 
 #Region "Data Source Properties"
-    ''' <summary>
-    ''' Auto-implemented, so it holds Nothing until a caller assigns it. Assigning it runs no code
-    ''' of its own, so no control declared here reloads from the new participant.
-    ''' </summary>
-    Public Property Participant() As WIC.Participant.Participant
 
 #End Region
 

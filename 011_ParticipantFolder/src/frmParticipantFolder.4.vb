@@ -314,12 +314,12 @@ Partial Public Class frmParticipantFolder
 
             Dim oldHousehold As New Household
 
-            householdIdXml = ServiceInstance.ParticipantServices.GetOldHouseholdId(CType(mParticipant.GsChangeHouseholdId.HouseholdChangeEbtId, String))
+            householdIdXml = WIC.ServiceAgents.ServiceInstance.ParticipantServices.GetOldHouseholdId(CType(mParticipant.GsChangeHouseholdId.HouseholdChangeEbtId, String))
 
             draleniaTranslator.fromXML(householdIdXml, householdId)
 
             If householdId.Trim().Length > 0 Then
-                householdIdXml = ServiceInstance.ParticipantServices.GetHousehold(householdId)
+                householdIdXml = WIC.ServiceAgents.ServiceInstance.ParticipantServices.GetHousehold(householdId)
 
                 draleniaTranslator.fromXML(householdIdXml, oldHousehold)
 
@@ -343,12 +343,12 @@ Partial Public Class frmParticipantFolder
 
             ' Keyed on the member's current household ID; otherwise the same two-step lookup, with
             ' the same empty Household for a blank ID.
-            householdIdXml = ServiceInstance.ParticipantServices.GetOldHouseholdId(CType(mParticipant.Member.HouseholdId, String))
+            householdIdXml = WIC.ServiceAgents.ServiceInstance.ParticipantServices.GetOldHouseholdId(CType(mParticipant.Member.HouseholdId, String))
 
             draleniaTranslator.fromXML(householdIdXml, householdId)
 
             If householdId.Trim().Length > 0 Then
-                householdIdXml = ServiceInstance.ParticipantServices.GetHousehold(householdId)
+                householdIdXml = WIC.ServiceAgents.ServiceInstance.ParticipantServices.GetHousehold(householdId)
 
                 draleniaTranslator.fromXML(householdIdXml, oldHousehold)
 

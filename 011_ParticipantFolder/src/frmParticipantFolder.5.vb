@@ -12,7 +12,6 @@ Imports Wic.Participant
 Imports Wic.FoodInstruments
 Imports Wic.Messages.AppStateListener
 Imports Wic.LocalCache
-Imports wic = Wic.Windows.Participant
 Imports Wic.Shared.Settings
 Imports Wic.Shared.Security
 Imports Wic.Windows.Common

@@ -87,7 +87,7 @@ Partial Public Class frmParticipantFolder
         ' Use state wic id if it has been provided, otherwise get the data from mParticipant object
         If stateWicId <> "" Then
             ' Only the first result of the statewide search is used.
-            items = ParticipantServicesAgent.SearchStatewide("", stateWicId, "", "", "", "", "", "", "", "", "", "")
+            items = Instance.ParticipantServicesAgent.SearchStatewide("", stateWicId, "", "", "", "", "", "", "", "", "", "")
             item = items(0)
         Else
             item.FirstName = mParticipant.Member.FirstName
@@ -199,7 +199,7 @@ Partial Public Class frmParticipantFolder
         Else
             ' Only do participant retrieval if it has not already been retrieved
             If mParticipant Is Nothing Then
-                mParticipant = ParticipantServicesAgent.GetParticipant(StateWICId)
+                mParticipant = Instance.ParticipantServicesAgent.GetParticipant(StateWICId)
             End If
             ' The maximum breastfeeding amount is compared as the string "5". The item also needs
             ' a breastfeeding participant who could be loaded.
@@ -258,7 +258,7 @@ Partial Public Class frmParticipantFolder
             If IsValidCertification() Then
                 ' The certification is fetched again so the VOC count is current rather than taken
                 ' from the loaded participant.
-                vocCertification = ParticipantServicesAgent.GetCertification(Participant.Certification.CertificationId)
+                vocCertification = Instance.ParticipantServicesAgent.GetCertification(Participant.Certification.CertificationId)
                 If vocCertification.VOCCount < BusinessRules.GetVOCAllowedCount Then
                     Me.miProduceVocDocument.Enabled = True
                 Else
@@ -433,14 +433,14 @@ Partial Public Class frmParticipantFolder
                     If mHadPreviousEBTPending Then
 
                         'Need to issue instruments for pending EDA
-                        If ParticipantServicesAgent.ResolveEBTPendting(mParticipant.Member.HouseholdId, mClinicID, mAgencyID) = Utilities.EBTIssuanceReturnCode.ProcedureError Then
+                        If Instance.ParticipantServicesAgent.ResolveEBTPendting(mParticipant.Member.HouseholdId, mClinicID, mAgencyID) = Utilities.EBTIssuanceReturnCode.ProcedureError Then
                             MsgBox("No account/EDA found on system for Household ID.", MsgBoxStyle.Exclamation, Me.Text)
                             ' The EBT household demographics item is enabled only when no account
                             ' could be resolved.
                             miEBTHHDemo.Enabled = True
                         Else
                             'The EDA was resolved and we can proceed with the household
-                            LockParticipantFolder(FoodInstrumentServiceAgent.EBTIssuanceIsHouseholdPendingByStateWICID(mParticipant.Member.StateWicId))
+                            LockParticipantFolder(Instance.FoodInstrumentServiceAgent.EBTIssuanceIsHouseholdPendingByStateWICID(mParticipant.Member.StateWicId))
                         End If
                     Else
 
@@ -460,7 +460,7 @@ Partial Public Class frmParticipantFolder
                         ' another user keeps it False, so each Retry queries the lock again.
                         Do While Not bLockedByOtherUser
 
-                            dsHhLockAndCheckIsssuance = ParticipantServicesAgent.CheckForHouseholdLock(mParticipant.Member.HouseholdId, mParticipant.Member.StateWicId, CType(ApplicationManager.CurrentStaffMember, System.Security.Principal.IPrincipal).Identity.Name, System.Environment.MachineName)
+                            dsHhLockAndCheckIsssuance = Instance.ParticipantServicesAgent.CheckForHouseholdLock(mParticipant.Member.HouseholdId, mParticipant.Member.StateWicId, CType(ApplicationManager.CurrentStaffMember, System.Security.Principal.IPrincipal).Identity.Name, System.Environment.MachineName)
 
                             ' When no lock rows come back, the household counts as unlocked and
                             ' issuance proceeds.
@@ -507,7 +507,7 @@ Partial Public Class frmParticipantFolder
                                     bLockedByOtherUser = False
                                 Case HouseholdLockEnum.ChecksIssued
                                     ' benefits have been issued, reload the participant and continue
-                                    mParticipant.Member = ParticipantServicesAgent.GetMember(mParticipant.Member.StateWicId)
+                                    mParticipant.Member = Instance.ParticipantServicesAgent.GetMember(mParticipant.Member.StateWicId)
                                     bLockedByOtherUser = True
                                 Case Else
                                     MsgBox("An error occurred attempting to determine if the Household is locked." & vbCrLf & "Please close the Participant Folder and try again.", MsgBoxStyle.OkOnly, MessageBoxCaption)
@@ -535,7 +535,7 @@ Partial Public Class frmParticipantFolder
                             'Validation for 1/1/1900
                             If Not issueChecksDialog.LastCheckLDTU = Nothing Then
 
-                                mParticipant.Member = ParticipantServicesAgent.GetMember(mParticipant.Member.StateWicId)
+                                mParticipant.Member = Instance.ParticipantServicesAgent.GetMember(mParticipant.Member.StateWicId)
 
                                 'Copy the refreshed member for finalization
                                 mOriginalParticipant.Member = CType(mParticipant.Member.Copy, Member)
@@ -545,11 +545,11 @@ Partial Public Class frmParticipantFolder
 
                         Else
                             'Upg 3.5 to 4.0 - Folder did not load, we have to set status to unlocked
-                            ParticipantServicesAgent.UnlockHousehold(mParticipant.Member.HouseholdId, False)
+                            Instance.ParticipantServicesAgent.UnlockHousehold(mParticipant.Member.HouseholdId, False)
                         End If
 
                         'The dialog could reload the participant, so listen
-                        Me.Participant = ParticipantServicesAgent.GetParticipant(Me.Participant.Member.StateWicId)
+                        Me.Participant = Instance.ParticipantServicesAgent.GetParticipant(Me.Participant.Member.StateWicId)
                         'Persist the participant
                         mOriginalParticipant = CType(Me.Participant.Copy, Participant)
 

@@ -104,7 +104,7 @@ Partial Public Class frmParticipantFolder
                                 'Members are removed from Pending BF Women or Children and given other clinic staff assignments
                                 'When a woman's status changed to NBP, it is important to remove all category flags assigned to the children
                                 'The removal of these flags keeps the women off the BFW Priority lists
-                                Dim postpartumInfantList As New PostpartumInfants
+                                Dim postpartumInfantList As New WIC.Participant.PostPartumInfants
                                 postpartumInfantList = ServiceAgents.Instance.ParticipantServicesAgent.GetPostpartumInfants(0, mParticipant.StateWicID, "")
                                 ' Stop reasons are cleared and the category change screen is
                                 ' shown only when the participant has at least one postpartum
@@ -236,7 +236,7 @@ Partial Public Class frmParticipantFolder
 
                                     '*************************************do not reorder. this must come before instruction focus is called****************************
                                     'infants might have to change category with their mother. Save infant rf info as well
-                                    Dim PostPartumInfants2 As New PostpartumInfants
+                                    Dim PostPartumInfants2 As New WIC.Participant.PostPartumInfants
                                     PostPartumInfants2 = ServiceAgents.Instance.ParticipantServicesAgent.GetPostpartumInfants(0, mParticipant.StateWicID, "")
                                     If PostPartumInfants2 IsNot Nothing Then
                                         ' Walk backwards because RemoveAt shifts later items.

@@ -274,7 +274,7 @@ Public Class frmTerminateParticipant
             Participant.Certification.CreateTerminationNotice = chkCreateTerminationNotice.Checked
             Participant.Certification.TerminationDate = CDate(uccTerminationDate.Value)
             Participant.CompactData()
-            Logger.Write("Add Risk Factors - frmTerminateParticipant.click - SaveParticipant")
+            WIC.Common.Logger.Write("Add Risk Factors - frmTerminateParticipant.click - SaveParticipant")
             ' The saved participant returned by the service replaces the local one, so PrintNotice
             ' works from the saved copy.
             Participant = WIC.ServiceAgents.Instance.ParticipantServicesAgent.SaveParticipant(Participant)

@@ -176,11 +176,14 @@ Public Class NonWicInfants
 #Region "  Class Method Declarations  "
 
 	' Gets the Infant from the list
-	Public Shadows Default ReadOnly Property Item(ByVal Index As Integer) As NonWicInfant
+	Public Shadows Default Property Item(ByVal Index As Integer) As NonWicInfant
 		Get
 			' Throws InvalidCastException if the stored item is not a NonWicInfant.
 			Return CType(MyBase.Item(Index), NonWicInfant)
 		End Get
+		Set(ByVal value As NonWicInfant)
+			MyBase.Item(Index) = value
+		End Set
 	End Property
 
 #End Region

@@ -164,7 +164,7 @@ Public Class frmAdjustBusinessHours
             mBusinessHours = New BusinessHours
             ' The same date is passed as both range ends, so only that day's blocks are
             ' returned.
-            DTO.fromXML(ServiceInstance.CalendarServices().GetBusinessHours(mAgencyId, mClinicId, mBusinessDate, mBusinessDate), mBusinessHours)
+            DTO.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices().GetBusinessHours(mAgencyId, mClinicId, mBusinessDate, mBusinessDate), mBusinessHours)
 
             ' When the day has no hours, the method returns before binding. Callers clear
             ' DataSource first, so the grid is left empty and Edit and Delete stay disabled.
@@ -216,7 +216,7 @@ Public Class frmAdjustBusinessHours
             mBusinessHour = mBusinessHours.Item(dgBusinessHours.CurrentRowIndex)
             ' Passing the business date as both range ends limits the schedules to that single
             ' day.
-            xmlResourceSchedules = ServiceInstance.CalendarServices.GetResourceSchedules(mAgencyId, mClinicId, mBusinessDate, mBusinessDate)
+            xmlResourceSchedules = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetResourceSchedules(mAgencyId, mClinicId, mBusinessDate, mBusinessDate)
             DTO.fromXML(xmlResourceSchedules, rss)
 
             For Each rs In rss
@@ -246,7 +246,7 @@ Public Class frmAdjustBusinessHours
 
         Try
             ' Retrieve the class schedules.
-            DTO.fromXML(ServiceInstance.CalendarServices().GetClassSchedules(mAgencyId, mClinicId, CStr(0), mBusinessDate), clss)
+            DTO.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices().GetClassSchedules(mAgencyId, mClinicId, CStr(0), mBusinessDate), clss)
             Dim EndTime As DateTime
 
             mBusinessHour = mBusinessHours.Item(dgBusinessHours.CurrentRowIndex)
@@ -288,7 +288,7 @@ Public Class frmAdjustBusinessHours
             ' This relies on ResourcesSchedulesExist having run first, because that call is
             ' what loads mBusinessHour from the selected row. Note that the appointment check
             ' covers the whole business date, not just the selected block's hours.
-            If ServiceInstance.CalendarServices.AppointmentsScheduledForDate(mBusinessHour.AgencyId, mBusinessHour.ClinicId, mBusinessHour.BusinessDate) Then
+            If WIC.ServiceAgents.ServiceInstance.CalendarServices.AppointmentsScheduledForDate(mBusinessHour.AgencyId, mBusinessHour.ClinicId, mBusinessHour.BusinessDate) Then
                 mBrokenRules.Add(Rule.LevelTypeEnum.Information, mResourceManager.GetString(20090D), "", "")
             End If
 
@@ -430,7 +430,7 @@ Public Class frmAdjustBusinessHours
                 ' mBusinessHour was last set inside Verify, by ResourcesSchedulesExist, from
                 ' the grid's current row. That row is the block sent for deletion.
                 DTO.toXML(mBusinessHour, xmlBusinessHour)
-                ServiceInstance.CalendarServices.DeleteBusinessHour(xmlBusinessHour)
+                WIC.ServiceAgents.ServiceInstance.CalendarServices.DeleteBusinessHour(xmlBusinessHour)
                 ' The grid is unbound before reloading, so that deleting the last block leaves
                 ' an empty grid rather than the deleted row.
                 dgBusinessHours.DataSource = Nothing

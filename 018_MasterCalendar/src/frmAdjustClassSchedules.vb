@@ -109,7 +109,7 @@ Partial Public Class frmAdjustClassSchedules
             mResourceSchedules = New WIC.Calendar.ResourceSchedules()
             ' The same date is passed as start and end, so only resources for that one day are
             ' returned.
-            xmlTranslator.fromXML(ServiceInstance.CalendarServices.GetResourceSchedules(mAgencyId, mClinicId, mAvailabilityDate, mAvailabilityDate), mResourceSchedules)
+            xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices.GetResourceSchedules(mAgencyId, mClinicId, mAvailabilityDate, mAvailabilityDate), mResourceSchedules)
 
             'if there are no resource then the scheduler cannot add class schedules for that date since classes will be related to resource
             'they cannot be added without a resource.
@@ -141,7 +141,7 @@ Partial Public Class frmAdjustClassSchedules
             ' resource do not remain.
             mClassSchedules = New WIC.Calendar.ClassSchedules
             ' The classes are for the selected resource on the single chosen date.
-            xmlClassScheduleList = ServiceInstance.CalendarServices.GetClassSchedules(Me.AgencyId, ClinicId, cboResource.SelectedValue, AvailabilityDate, AvailabilityDate)
+            xmlClassScheduleList = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetClassSchedules(Me.AgencyId, ClinicId, cboResource.SelectedValue, AvailabilityDate, AvailabilityDate)
 
             xmlTranslator.fromXML(xmlClassScheduleList, mClassSchedules)
             ClearDataGrid()
@@ -390,7 +390,7 @@ Partial Public Class frmAdjustClassSchedules
                                                   MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
 
                 ' MM 41686 change
-                xmlList = ServiceInstance.CalendarServices.GetClassEnrollments(mClassSchedules(dgScheduledClasses.CurrentCell.RowNumber).ClassScheduleId)
+                xmlList = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetClassEnrollments(mClassSchedules(dgScheduledClasses.CurrentCell.RowNumber).ClassScheduleId)
 
                 ' An empty or blank response means no enrollments. enrollmentList then stays empty
                 ' and the delete goes ahead.
@@ -404,7 +404,7 @@ Partial Public Class frmAdjustClassSchedules
 
                     xmlTranslator = New Translator()
                     xmlTranslator.toXML(mClassSchedules(dgScheduledClasses.CurrentCell.RowNumber), xmlItem)
-                    ServiceInstance.CalendarServices.DeleteClassSchedule(xmlItem)
+                    WIC.ServiceAgents.ServiceInstance.CalendarServices.DeleteClassSchedule(xmlItem)
                     ' After a delete the list is reloaded from the service instead of being edited
                     ' in place, so the grid shows what the server now holds.
                     LoadClassScheduleGrid()

@@ -118,10 +118,10 @@ Public Class frmAdjustResourceSchedules
 
 
       If (Me.cboResource.SelectedIndex = -1) Then
-        mBrokenRules.Add(Rule.LevelTypeEnum.Break, ResourceManager.GetString(ResourceTextEnum.ErrorMessage10032).Replace("{Control Label}", ResourceDisplayName), "", ResourceDisplayName)
+        mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Break, ResourceManager.GetString(ResourceTextEnum.ErrorMessage10032).Replace("{Control Label}", ResourceDisplayName), "", ResourceDisplayName)
       End If
     Catch Ex As System.Exception
-      mBrokenRules.Add(Rule.LevelTypeEnum.Break, Ex.Message, "", "")
+      mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Break, Ex.Message, "", "")
 
     Finally
       ResourceManager = Nothing
@@ -149,7 +149,7 @@ Public Class frmAdjustResourceSchedules
       mResourceSchedules = New Wic.Calendar.ResourceSchedules
       ' Start and end dates are both the availability date, and no resource id is given, so this
       ' returns every resource's blocks for that single day.
-      XlatBO.fromXML(ServiceInstance.CalendarServices().GetResourceSchedules(mAgencyId, mClinicId, mAvailabilityDate, mAvailabilityDate), mResourceSchedules)
+      XlatBO.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices().GetResourceSchedules(mAgencyId, mClinicId, mAvailabilityDate, mAvailabilityDate), mResourceSchedules)
 
       ' When the day has no schedules at all, the combo is never bound and the flag stays False.
       ' Add is disabled because it reads cboResource.SelectedValue.
@@ -283,7 +283,7 @@ Public Class frmAdjustResourceSchedules
       mResourceSchedules = New Wic.Calendar.ResourceSchedules
       ' This fetches again, limited to the resource selected in the combo. SelectedValue must be
       ' set here, or ToString fails.
-      XlatBO.fromXML(ServiceInstance.CalendarServices().GetResourceSchedules(Me.AgencyId, Me.ClinicId, Me.AvailabilityDate, Me.AvailabilityDate, CType(Me.cboResource.SelectedValue.ToString(), Integer)), mResourceSchedules)
+      XlatBO.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices().GetResourceSchedules(Me.AgencyId, Me.ClinicId, Me.AvailabilityDate, Me.AvailabilityDate, CType(Me.cboResource.SelectedValue.ToString(), Integer)), mResourceSchedules)
 
       If mResourceSchedules.Count > 0 Then
 
@@ -422,7 +422,7 @@ Public Class frmAdjustResourceSchedules
         ResourceSchedule = CType(schedules(Me.dgScheduledResources.CurrentCell.RowNumber), ResourceSchedule)
         ' The block is deleted only when the service reports no appointments for this resource,
         ' date and time range. Start and end are passed as the HHMM numbers from FormatTime.
-        If Not ServiceInstance.CalendarServices().AppointmentsScheduledForResourceDateTime( _
+        If Not WIC.ServiceAgents.ServiceInstance.CalendarServices().AppointmentsScheduledForResourceDateTime( _
               ResourceSchedule.AgencyId, _
               ResourceSchedule.ClinicId, _
               ResourceSchedule.AvailabilityDate, _
@@ -431,7 +431,7 @@ Public Class frmAdjustResourceSchedules
               FormatTime(ResourceSchedule.StartTime), _
               FormatTime(ResourceSchedule.EndTime)) Then
           Translator.toXML(ResourceSchedule, buffer)
-          ServiceInstance.CalendarServices().DeleteResourceSchedule(buffer)
+          WIC.ServiceAgents.ServiceInstance.CalendarServices().DeleteResourceSchedule(buffer)
           ' The row is removed locally instead of fetching again. The remaining items are copied
           ' into a new collection, and rebinding that collection makes the grid redraw.
           schedules.RemoveAt(Me.dgScheduledResources.CurrentCell.RowNumber)
@@ -542,7 +542,7 @@ Public Class frmAdjustResourceSchedules
       ' that point.
       If (cboResource.SelectedValue Is Nothing) = False And mResorceStatus Then
         mResourceSchedules = New Wic.Calendar.ResourceSchedules
-        XlatBO.fromXML(ServiceInstance.CalendarServices().GetResourceSchedules(Me.AgencyId, Me.ClinicId, Me.AvailabilityDate, Me.AvailabilityDate, CType(Me.cboResource.SelectedValue.ToString(), Integer)), mResourceSchedules)
+        XlatBO.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices().GetResourceSchedules(Me.AgencyId, Me.ClinicId, Me.AvailabilityDate, Me.AvailabilityDate, CType(Me.cboResource.SelectedValue.ToString(), Integer)), mResourceSchedules)
         ClearDataGrid()
         PopulateScheduleResourcesGrid()
       End If

@@ -79,7 +79,7 @@ Public Class frmClearClassSchedules
             ' Only schedules from today through one year ahead are loaded. The resource and topic
             ' lists offer only entries with a schedule in this window, which matches the end-date
             ' limit in Verify.
-            strSearch = ServiceInstance.CalendarServices.GetClassSchedules(AgencyId, ClinicId, 0, Today.Date, Today.Date.AddYears(1))
+            strSearch = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetClassSchedules(AgencyId, ClinicId, 0, Today.Date, Today.Date.AddYears(1))
             objTranslator.fromXML(strSearch, mClassSchedules)
 
             LoadResource()
@@ -317,7 +317,7 @@ Public Class frmClearClassSchedules
             ' result blocks the clear.
             If Me.CtlDateRange.StartDate <> Nothing And Me.CtlDateRange.EndDate <> Nothing And _
                     Not Me.cboResource.SelectedIndex = -1 And Not Me.cboTopic.SelectedIndex = -1 Then
-                If ServiceInstance.CalendarServices.CheckClassSchedules(AgencyId, _
+                If WIC.ServiceAgents.ServiceInstance.CalendarServices.CheckClassSchedules(AgencyId, _
                         ClinicId, _
                         Me.CtlDateRange.StartDate, _
                         Me.CtlDateRange.EndDate, _
@@ -366,7 +366,7 @@ Public Class frmClearClassSchedules
 
         mClassSchedules = New ClassSchedules
 
-        strSearch = ServiceInstance.CalendarServices.GetClassSchedules(AgencyId, ClinicId, 0, Today.Date, Today.Date.AddYears(1))
+        strSearch = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetClassSchedules(AgencyId, ClinicId, 0, Today.Date, Today.Date.AddYears(1))
 
         objTranslator.fromXML(strSearch, mClassSchedules)
 
@@ -395,7 +395,7 @@ Public Class frmClearClassSchedules
 
         Try
 
-            strSearch = ServiceInstance.CalendarServices.ClearGroupClassSchedules(Me.mAgencyId, Me.mClinicId, Me.CtlDateRange.StartDate, Me.CtlDateRange.EndDate, Me.CtlWeeksSelection.SelectedWeeks, Me.CtlDaysSelection.SelectedDays, Me.cboResource.SelectedValue, Me.cboTopic.SelectedValue)
+            strSearch = WIC.ServiceAgents.ServiceInstance.CalendarServices.ClearGroupClassSchedules(Me.mAgencyId, Me.mClinicId, Me.CtlDateRange.StartDate, Me.CtlDateRange.EndDate, Me.CtlWeeksSelection.SelectedWeeks, Me.CtlDaysSelection.SelectedDays, Me.cboResource.SelectedValue, Me.cboTopic.SelectedValue)
             objTranslator.fromXML(strSearch, objLog)
 
             frmViewLog.TextToDisplay = objLog.ToString()

@@ -90,7 +90,7 @@ Public Class frmClearResourceSchedules
                 sSelectedDays = CtlDaysSelection.SelectedDays.Substring(0, CtlDaysSelection.SelectedDays.Length - 1)
             End If
 
-            sXMLStringResult = ServiceInstance.CalendarServices.ClearResourceSchedules( _
+            sXMLStringResult = WIC.ServiceAgents.ServiceInstance.CalendarServices.ClearResourceSchedules( _
             AgencyId, _
             ClinicId, _
             CtlDateRange.StartDate, _
@@ -247,7 +247,7 @@ Public Class frmClearResourceSchedules
         Try
 
             xmlString = _
-             ServiceInstance.CalendarServices.GetResourceSchedules(AgencyId, mClinicId, _
+             WIC.ServiceAgents.ServiceInstance.CalendarServices.GetResourceSchedules(AgencyId, mClinicId, _
              Now.Date, Now.Date.AddYears(1))
 
             translator.fromXML(xmlString, CType(resourcesList, BusinessObjectCollection))

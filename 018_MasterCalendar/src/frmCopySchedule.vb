@@ -78,7 +78,7 @@ Partial Public Class frmCopySchedule
 
         Try
 
-            xml = ServiceInstance.CalendarServices().CopyClinicSchedule(scheduleAgencyId, baseClinicId, targetClinicId, startDate, endDate)
+            xml = WIC.ServiceAgents.ServiceInstance.CalendarServices().CopyClinicSchedule(scheduleAgencyId, baseClinicId, targetClinicId, startDate, endDate)
             xlator.fromXML(xml, CObj(copyLog))
 
             eventLogViewer.TextToDisplay = copyLog.ToString()

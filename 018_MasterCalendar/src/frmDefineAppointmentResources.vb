@@ -77,7 +77,7 @@ Public Class frmDefineAppointmentResources
         Try
             Dim xmlStr As String
             mAppointmentResources = New AppointmentResources
-            xmlStr = ServiceInstance.CalendarServices.GetAppointmentResources(mAgencyId)
+            xmlStr = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetAppointmentResources(mAgencyId)
             iTranslator.fromXML(xmlStr, mAppointmentResources)
 
             ' With no resources, Edit and Delete are disabled and the dataset is not rebuilt.
@@ -248,7 +248,7 @@ Public Class frmDefineAppointmentResources
             strResourceIds = String.Empty
 
             'Go to the appointment service and returns all appointments given the criteria
-            xmlStr = ServiceInstance.CalendarServices.GetResourceSchedules(String.Empty, String.Empty, fromDate, _
+            xmlStr = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetResourceSchedules(String.Empty, String.Empty, fromDate, _
                         endDate, mAppointmentResource.AppointmentResourceId)
 
             'Take those appointments and populates a business object
@@ -275,7 +275,7 @@ Public Class frmDefineAppointmentResources
             Dim fromDate As Date = StartDate
             Dim endDate As Date = DateAdd(DateInterval.Year, 1, Date.Today)
             classInstanceSchedules = New ClassSchedules
-            iTranslator.fromXML(ServiceInstance.CalendarServices.GetClassSchedules("", "", mAppointmentResource.AppointmentResourceId, fromDate, endDate), classInstanceSchedules)
+            iTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices.GetClassSchedules("", "", mAppointmentResource.AppointmentResourceId, fromDate, endDate), classInstanceSchedules)
 
             ' Only schedules whose resource id matches the selected resource count as usage.
             For Each schedule In classInstanceSchedules
@@ -307,7 +307,7 @@ Public Class frmDefineAppointmentResources
                 ' grid is rebuilt after the delete. Finally always resets it.
                 mDeletionInProgress = True
                 iTranslator.toXML(mAppointmentResource, xml)
-                ServiceInstance.CalendarServices.DeleteAppointmentResource(xml)
+                WIC.ServiceAgents.ServiceInstance.CalendarServices.DeleteAppointmentResource(xml)
 
                 ' Deletion successful; remove the resource from the collection
                 ' and refresh the display
@@ -468,7 +468,7 @@ Public Class frmDefineAppointmentResources
             With New frmUpdateAppointmentResource
                 .AgencyId = mAgencyId
                 .AppointmentResources = mAppointmentResources
-                If .ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     DisplayAppointmentResources()
                 End If
                 .Dispose()
@@ -503,7 +503,7 @@ Public Class frmDefineAppointmentResources
                 ' when appointments are already found.
                 .IsScheduled = (.SelectedAppointmentResource.Active = True AndAlso (AppointmentsExist() OrElse ClassSchedulesExist()))
 
-                If .ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     DisplayAppointmentResources()
                 End If
                 .Dispose()
@@ -730,8 +730,8 @@ Public Class frmDefineAppointmentResources
     ''' result stays DialogResult.None when nothing is pending, so callers that test only for Cancel
     ''' go ahead.
     ''' </summary>
-    Private Function CheckandSaveChanges(ByVal sender As String) As Windows.Forms.DialogResult
-        Dim result As Windows.Forms.DialogResult
+    Private Function CheckandSaveChanges(ByVal sender As String) As System.Windows.Forms.DialogResult
+        Dim result As System.Windows.Forms.DialogResult
 
         ' The handlers are detached so that re-checking a radio button in the Cancel branch does
         ' not call back into this method. RowEnter is detached and re-attached once, which keeps
@@ -918,13 +918,13 @@ Public Class frmDefineAppointmentResources
                     End If
 
                     iTranslator.toXML(savedResource, xmlStr)
-                    ServiceInstance.CalendarServices.SaveAppointmentResource(xmlStr)
+                    WIC.ServiceAgents.ServiceInstance.CalendarServices.SaveAppointmentResource(xmlStr)
 
                     iTranslator.fromXML(xmlStr, savedResource)
 
                     ' This slot is found by id, because the collection keeps the service order
                     ' while the grid follows SortOrder.
-                    mAppointmentResources.Item(i) = savedResource
+                    DirectCast(mAppointmentResources, DRALENIA.BPDS.BusinessObjectCollection).Item(i) = savedResource
 
                     'Refresh cache
                     localData.GetData(LocalReferenceData.TableEnum.AppointmentResources, AppointmentResourceMapping.GetMappings(), cachedResources, Nothing, True)

@@ -105,7 +105,7 @@ Public Class frmDefineClasses
             LoadEducationTopics()
             LoadLanguage()
 
-            aTranslator.fromXML(ServiceInstance.CalendarServices().GetClassSchedules(AgencyId, ClinicId), mClassSchedules)
+            aTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices().GetClassSchedules(AgencyId, ClinicId), mClassSchedules)
             ClearDataGrid()
             AddScheduleClasses()
             PopulateScheduleClassesGrid()
@@ -151,7 +151,7 @@ Public Class frmDefineClasses
 
         Try
             ' Only resources with an availability date of today or later are offered.
-            atranslator.fromXML(ServiceInstance.CalendarServices().GetResourceSchedules(mAgencyId, mClinicId), aResourceSchedules)
+            atranslator.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices().GetResourceSchedules(mAgencyId, mClinicId), aResourceSchedules)
             'Get appointment resources that have a future availability date.
             filters.Add(New Filter("AvailabilityDate", OperatorType.GreaterThanOrEqualTo, Today.Date), ComparerType.And)
             aResourceSchedules = CType(aResourceSchedules.Search(filters), ResourceSchedules)
@@ -434,7 +434,7 @@ Public Class frmDefineClasses
         Try
             Verify()
 
-            aResult = ServiceInstance.CalendarServices().DefineGroupClassSchedule(AgencyId, ClinicId, cboResource.SelectedValue, CtlDateRange.StartDate, CtlDateRange.EndDate, CStr(umeClassTime.Value), nudDuration.Value, cboTopic.SelectedValue, umeSeats.Value, cboLanguage.SelectedValue, CtlWeeksSelection.SelectedWeeks, CtlDaysSelection.SelectedDays)
+            aResult = WIC.ServiceAgents.ServiceInstance.CalendarServices().DefineGroupClassSchedule(AgencyId, ClinicId, cboResource.SelectedValue, CtlDateRange.StartDate, CtlDateRange.EndDate, CStr(umeClassTime.Value), nudDuration.Value, cboTopic.SelectedValue, umeSeats.Value, cboLanguage.SelectedValue, CtlWeeksSelection.SelectedWeeks, CtlDaysSelection.SelectedDays)
 
             aTranslator.fromXML(aResult, aLog)
             ' Display errors on the viewer
@@ -522,7 +522,7 @@ Public Class frmDefineClasses
             ' Start from an empty collection before reloading, so the grid reflects the service's
             ' current list including the classes just defined.
             mClassSchedules = New ClassSchedules
-            aTranslator.fromXML(ServiceInstance.CalendarServices().GetClassSchedules(AgencyId, ClinicId), mClassSchedules)
+            aTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices().GetClassSchedules(AgencyId, ClinicId), mClassSchedules)
 
             ' Reset runs before the grid refresh. It does not change the resource, so the
             ' refreshed list is for the same resource.

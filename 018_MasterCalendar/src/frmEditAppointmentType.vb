@@ -124,7 +124,7 @@ Partial Public Class frmEditAppointmentType
             ' Loads the durations of all appointment types for the agency; the per-site search
             ' below narrows them to this type. The parentheses pass mDefaultDurations by value, so
             ' FromXML cannot replace the reference and has to fill the existing instance.
-            lTranslator.FromXML(ServiceInstance.CalendarServices.GetDefaultDurations(mAgencyId), (mDefaultDurations))
+            lTranslator.FromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices.GetDefaultDurations(mAgencyId), (mDefaultDurations))
 
             'store the return instance
             lDefaultDurations = New DefaultDurations()
@@ -267,7 +267,7 @@ Partial Public Class frmEditAppointmentType
             ' saved every time.
             If mSelectedAppointmentType.PropertyValuesHaveChanged Then
                 lTranslator.ToXML(mSelectedAppointmentType, lXmlAppointmentType)
-                ServiceInstance.CalendarServices.SaveAppointmentType(lXmlAppointmentType)
+                WIC.ServiceAgents.ServiceInstance.CalendarServices.SaveAppointmentType(lXmlAppointmentType)
             End If
 
             SaveDefaultDurations()
@@ -374,7 +374,7 @@ Partial Public Class frmEditAppointmentType
             ' The whole mDefaultDurations collection is sent. It holds every duration loaded for
             ' the agency, not only those of this appointment type.
             lTranslator.ToXML(mDefaultDurations, lXmlDefaultDurations)
-            ServiceInstance.CalendarServices.SaveDefaultDurations(lXmlDefaultDurations)
+            WIC.ServiceAgents.ServiceInstance.CalendarServices.SaveDefaultDurations(lXmlDefaultDurations)
 
         Catch ex As Exception
 

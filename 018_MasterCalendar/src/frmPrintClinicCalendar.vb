@@ -134,7 +134,7 @@ Public Class frmPrintClinicCalendar
 
             ' This single query for all selected clinics only decides whether there is anything to
             ' print at all.
-            result = ServiceInstance.CalendarServices.GetCalendarClinicDetail(Me.AgencyId, criteria, beginDate, endDate)
+            result = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetCalendarClinicDetail(Me.AgencyId, criteria, beginDate, endDate)
 
             objDataSetTranslator.CheckForException(result)
 

@@ -368,7 +368,7 @@ Public Class frmPrintClinicClassCalendar
             ' Runs only when Verify did not throw. The method handles its own errors and the
             ' no-data case, so OK is set once verification passes.
             Me.GenerateClinicClassReport()
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally

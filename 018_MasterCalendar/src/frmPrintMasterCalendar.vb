@@ -66,7 +66,7 @@ Public Class frmPrintMasterCalendar
         Dim objListItem As MasterCalendarListItem
         Dim i, j As Integer
         Dim existingDateFound, existingMonthFound As Boolean
-        Dim objSystem As SystemServices
+        Dim objSystem As SystemServices.SystemService
         Dim authenticate As New AuthenticationManager
         Dim objProfile As New UserProfile
         Dim objTranslator As New Translator

@@ -21,10 +21,10 @@ Partial Class frmReplicateDay
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents lblServiceSiteValue As System.Windows.Forms.Label
     Friend WithEvents btnApply As System.Windows.Forms.Button
-    Friend WithEvents CtlDaysSelection As RALRIVEL.Windows.Calendar.ctlDaysSelection
-    Friend WithEvents CtlWeeksSelection As RALRIVEL.Windows.Calendar.ctlWeeksSelection
+    Friend WithEvents CtlDaysSelection As WIC.Windows.Calendar.ctlDaysSelection
+    Friend WithEvents CtlWeeksSelection As WIC.Windows.Calendar.ctlWeeksSelection
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents CtlDateRange As RALRIVEL.Windows.Common.ctlDateRange
+    Friend WithEvents CtlDateRange As WIC.Windows.Common.ctlDateRange
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -37,9 +37,9 @@ Partial Class frmReplicateDay
         Me.btnCancel = New System.Windows.Forms.Button
         Me.lblServiceSiteValue = New System.Windows.Forms.Label
         Me.btnApply = New System.Windows.Forms.Button
-        Me.CtlDaysSelection = New RALRIVEL.Windows.Calendar.ctlDaysSelection
-        Me.CtlWeeksSelection = New RALRIVEL.Windows.Calendar.ctlWeeksSelection
-        Me.CtlDateRange = New RALRIVEL.Windows.Common.ctlDateRange
+        Me.CtlDaysSelection = New WIC.Windows.Calendar.ctlDaysSelection
+        Me.CtlWeeksSelection = New WIC.Windows.Calendar.ctlWeeksSelection
+        Me.CtlDateRange = New WIC.Windows.Common.ctlDateRange
         Me.Label1 = New System.Windows.Forms.Label
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
         Me.SuspendLayout()

@@ -11,7 +11,7 @@ Imports RALRIVEL.Reporting
 
 Public Class frmReplicateDay
     Inherits DRALENIA.BPDS.Windows.Forms.Form
-    Implements RALRIVEL.Common.IReset
+    Implements WIC.Common.IReset
 
 
 #Region "Private Member Variables"
@@ -72,7 +72,7 @@ Public Class frmReplicateDay
     ''' Puts the date range back to today through one year ahead and clears the week and day
     ''' selections.
     ''' </summary>
-    Public Sub Reset() Implements RALRIVEL.Common.IReset.Reset
+    Public Sub Reset() Implements WIC.Common.IReset.Reset
         CtlDateRange.StartDate = Date.Today
         CtlDateRange.EndDate = Date.Today.AddYears(1)
         CtlDaysSelection.ClearAll()
@@ -85,8 +85,8 @@ Public Class frmReplicateDay
     ''' </summary>
     Private Sub DisplayLog()
 
-        Dim mfrmLog As New RALRIVEL.Windows.Common.frmViewLog
-        Dim mobjLogfile As New RALRIVEL.Common.Log
+        Dim mfrmLog As New WIC.Windows.Common.frmViewLog
+        Dim mobjLogfile As New WIC.Common.Log
         Dim mstrReturn As String
         Dim mstrSelectedDays As String = String.Empty
         Dim mstrSelectedWeeks As String = String.Empty
@@ -101,7 +101,7 @@ Public Class frmReplicateDay
 
             ' The start and end dates, weeks and days sent here must be the ones Verify just
             ' checked. Nothing may change them between the two calls.
-            mstrReturn = ServiceInstance.CalendarServices.ReplicateBusinessDay(AgencyId, ClinicId, SourceDate, CtlDateRange.StartDate, CtlDateRange.EndDate, mstrSelectedWeeks, mstrSelectedDays)
+            mstrReturn = WIC.ServiceAgents.ServiceInstance.CalendarServices.ReplicateBusinessDay(AgencyId, ClinicId, SourceDate, CtlDateRange.StartDate, CtlDateRange.EndDate, mstrSelectedWeeks, mstrSelectedDays)
             mobjtranslator.fromXML(mstrReturn, CObj(mobjLogfile))
             mfrmLog.TextToDisplay = mobjLogfile.ToString
             mfrmLog.Text = EventLogTitle

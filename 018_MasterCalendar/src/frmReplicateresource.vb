@@ -119,7 +119,7 @@ Public Class frmReplicateresource
 		Try
 			'Get all resource schedules for the selected clinic and the selected date range
 			Dim xlator As New DataAccess.Translator
-			Dim lResourceSchedulesString As String = ServiceInstance.CalendarServices.GetResourceSchedules(mAgencyId, mClinicId, ctlDateRange.StartDate, ctlDateRange.EndDate)
+			Dim lResourceSchedulesString As String = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetResourceSchedules(mAgencyId, mClinicId, ctlDateRange.StartDate, ctlDateRange.EndDate)
 			xlator.fromXML(lResourceSchedulesString, lResourceSchedules)
 			xlator = Nothing
 
@@ -274,7 +274,7 @@ Public Class frmReplicateresource
 
 			' Both resource ids are passed as integers, so every AppointmentResourceId in the
 			' combos must convert with CInt.
-			lResult = ServiceInstance.CalendarServices.ReplicateResources(mAgencyId, mClinicId, Me.ctlDateRange.StartDate, Me.ctlDateRange.EndDate, CInt(Me.cboFromResource.SelectedValue), CInt(Me.cboToResource.SelectedValue))
+			lResult = WIC.ServiceAgents.ServiceInstance.CalendarServices.ReplicateResources(mAgencyId, mClinicId, Me.ctlDateRange.StartDate, Me.ctlDateRange.EndDate, CInt(Me.cboFromResource.SelectedValue), CInt(Me.cboToResource.SelectedValue))
 
 			lXlator.fromXML(lResult, Log)
 

@@ -114,7 +114,7 @@ Partial Public Class frmToggleDayAsHoliday
         Dim BOStream As String
         Try
             'Get the holidays
-            BOStream = ServiceInstance.CalendarServices().GetHolidays(mAgencyId, mClinicId, mSelectedDate, mSelectedDate)
+            BOStream = WIC.ServiceAgents.ServiceInstance.CalendarServices().GetHolidays(mAgencyId, mClinicId, mSelectedDate, mSelectedDate)
             ' This fills the collection in place, so mHolidays must already be created before
             ' this call.
             mTranslator.fromXML(BOStream, CType(mHolidays, BusinessObjectCollection))
@@ -127,7 +127,7 @@ Partial Public Class frmToggleDayAsHoliday
         Dim BOStream As String
         Try
             'Get the Business days
-            BOStream = ServiceInstance.CalendarServices().GetBusinessDays(mAgencyId, mClinicId, mSelectedDate, mSelectedDate)
+            BOStream = WIC.ServiceAgents.ServiceInstance.CalendarServices().GetBusinessDays(mAgencyId, mClinicId, mSelectedDate, mSelectedDate)
             mTranslator.fromXML(BOStream, CType(mBusinessDays, BusinessObjectCollection))
         Catch ex As Exception
             Throw ex
@@ -181,7 +181,7 @@ Partial Public Class frmToggleDayAsHoliday
                     ' With no cached clinics for the agency, nothing is saved and no error is
                     ' raised.
                     If clinics.Count > 0 Then
-                        ServiceInstance.CalendarServices().SaveHolidays(mAgencyId, clinics.ToArray, mSelectedDate, txtDescription.Text.Trim)
+                        WIC.ServiceAgents.ServiceInstance.CalendarServices().SaveHolidays(mAgencyId, clinics.ToArray, mSelectedDate, txtDescription.Text.Trim)
                     End If
                 Else
                     ' With no holiday loaded for the date, a new one is built from the form
@@ -197,7 +197,7 @@ Partial Public Class frmToggleDayAsHoliday
                     End If
 
                     mTranslator.toXML(holiday, BOStream)
-                    ServiceInstance.CalendarServices().SaveHoliday(BOStream)
+                    WIC.ServiceAgents.ServiceInstance.CalendarServices().SaveHoliday(BOStream)
                 End If
             Else
                 If chkApplyToAgency.Checked Then
@@ -205,13 +205,13 @@ Partial Public Class frmToggleDayAsHoliday
                     ' found a holiday for the date.
                     If mHolidays.Count > 0 Then
                         'should delete all holidays for a specific agency
-                        ServiceInstance.CalendarServices().DeleteHolidays(mAgencyId, mSelectedDate)
+                        WIC.ServiceAgents.ServiceInstance.CalendarServices().DeleteHolidays(mAgencyId, mSelectedDate)
                     End If
                 Else
                     If mHolidays.Count > 0 Then
                         ' Only the first loaded holiday is deleted.
                         mTranslator.toXML(mHolidays(0), BOStream)
-                        ServiceInstance.CalendarServices().DeleteHoliday(BOStream)
+                        WIC.ServiceAgents.ServiceInstance.CalendarServices().DeleteHoliday(BOStream)
                     End If
                 End If
 
@@ -253,7 +253,7 @@ Partial Public Class frmToggleDayAsHoliday
 
                 For Each clinic In clinics
                     'Fill business day (and only that business day) from the XML string
-                    mTranslator.fromXML(ServiceInstance.CalendarServices().GetBusinessDay(mAgencyId, clinic.ServiceSiteId, mSelectedDate), CType(busDay, Object))
+                    mTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices().GetBusinessDay(mAgencyId, clinic.ServiceSiteId, mSelectedDate), CType(busDay, Object))
                     ' DateTime equality compares ticks, so the time of day in mSelectedDate
                     ' must match as well.
                     If busDay.BusinessDate = mSelectedDate Then

@@ -17,12 +17,12 @@ Partial Public Class frmUpdateResourceSchedules
     'Do not modify it using the code editor.
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnOk As System.Windows.Forms.Button
-    Friend WithEvents CtlTimeRange As Ralrivel.Windows.Common.ctlTimeRange
+    Friend WithEvents CtlTimeRange As WIC.Windows.Common.ctlTimeRange
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnOk = New System.Windows.Forms.Button
-        Me.CtlTimeRange = New Ralrivel.Windows.Common.ctlTimeRange
+        Me.CtlTimeRange = New WIC.Windows.Common.ctlTimeRange
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
         Me.SuspendLayout()
         '

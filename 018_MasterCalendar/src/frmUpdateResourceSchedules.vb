@@ -35,7 +35,7 @@ Partial Public Class frmUpdateResourceSchedules
     Private Sub Verify()
         ' Verifies that all the fields are populated and valid
         ' Throws a Verification Exception if it fails, otherwise returns nothing
-        Dim thisResourceManager As New Common.ResourceManager
+        Dim thisResourceManager As New WIC.Common.ResourceManager
         Dim starttime As String
         Dim missingdata As Boolean
         Dim objTranslator As New DataAccess.Translator
@@ -77,12 +77,12 @@ Partial Public Class frmUpdateResourceSchedules
             End If
             'DO the Cross check of business hours only if all the values are there.
             If Not missingdata Then
-                Dim businessHours As New Ralrivel.Calendar.BusinessHours
+                Dim businessHours As New WIC.Calendar.BusinessHours
                 ' Business hours are asked for a single day, because AvailabilityDate is both the
                 ' start and the end of the range.
-                objTranslator.fromXML(RALRIVEL.ServiceAgents.ServiceInstance.CalendarServices.GetBusinessHours(mResourceSchedule.AgencyId, mResourceSchedule.ClinicId, mResourceSchedule.AvailabilityDate, mResourceSchedule.AvailabilityDate), businessHours)
+                objTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices.GetBusinessHours(mResourceSchedule.AgencyId, mResourceSchedule.ClinicId, mResourceSchedule.AvailabilityDate, mResourceSchedule.AvailabilityDate), businessHours)
 
-                If CalendarUtils.IsValidBusinessHourRange(businessHours, Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.StartTime)), Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.EndTime))) = False Then
+                If CalendarUtils.IsValidBusinessHourRange(businessHours, WIC.Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.StartTime)), WIC.Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.EndTime))) = False Then
                     ' This rule leaves missingdata unset, so the appointment check below still
                     ' runs.
                     mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Exclamation, thisResourceManager.GetString(10504D), "", CtlTimeRange.Tag)
@@ -100,22 +100,22 @@ Partial Public Class frmUpdateResourceSchedules
 
                     intCurrentStartTime = String.Empty
                     intCurrentEndTime = String.Empty
-                    intCurrentStartTime = Common.Utilities.ConvertTimeToString(CDate(mResourceSchedule.StartTime))
-                    intCurrentEndTime = Common.Utilities.ConvertTimeToString(CDate(mResourceSchedule.EndTime))
-                    intNewStartTime = Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.StartTime.Trim))
-                    intNewEndTime = Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.EndTime.Trim))
+                    intCurrentStartTime = WIC.Common.Utilities.ConvertTimeToString(CDate(mResourceSchedule.StartTime))
+                    intCurrentEndTime = WIC.Common.Utilities.ConvertTimeToString(CDate(mResourceSchedule.EndTime))
+                    intNewStartTime = WIC.Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.StartTime.Trim))
+                    intNewEndTime = WIC.Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.EndTime.Trim))
 
                     With mResourceSchedule
                         ' A later start trims the front of the day. For example, moving from 8:00
                         ' to 9:00 checks 8:00 to 9:00 for booked appointments.
                         If Convert.ToInt32(intCurrentStartTime) < Convert.ToInt32(intNewStartTime) Then
-                            bolTimeRangeExists = ServiceInstance.CalendarServices.AppointmentsScheduledForResourceDateTime(.AgencyId, .ClinicId, .AvailabilityDate, .AppointmentResourceId, True, intCurrentStartTime, intNewStartTime)
+                            bolTimeRangeExists = WIC.ServiceAgents.ServiceInstance.CalendarServices.AppointmentsScheduledForResourceDateTime(.AgencyId, .ClinicId, .AvailabilityDate, .AppointmentResourceId, True, intCurrentStartTime, intNewStartTime)
                         End If
 
                         ' An earlier end trims the back of the day. This is skipped once the front
                         ' check has already found appointments.
                         If Convert.ToInt32(intCurrentEndTime) > Convert.ToInt32(intNewEndTime) AndAlso Not bolTimeRangeExists Then
-                            bolTimeRangeExists = ServiceInstance.CalendarServices.AppointmentsScheduledForResourceDateTime(.AgencyId, .ClinicId, .AvailabilityDate, .AppointmentResourceId, True, intNewEndTime, intCurrentEndTime)
+                            bolTimeRangeExists = WIC.ServiceAgents.ServiceInstance.CalendarServices.AppointmentsScheduledForResourceDateTime(.AgencyId, .ClinicId, .AvailabilityDate, .AppointmentResourceId, True, intNewEndTime, intCurrentEndTime)
                         End If
 
                         If bolTimeRangeExists Then
@@ -171,8 +171,8 @@ Partial Public Class frmUpdateResourceSchedules
 #Region " Form Events "
     Private Sub frmUpdateResourceSchedules_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Cursor = Cursors.WaitCursor
-        HelpProvider1.HelpNamespace = (System.AppDomain.CurrentDomain.BaseDirectory() & Common.HelpIntegration.GetHelpPath(Common.HelpIntegration.MainExecutableEnum.HhsCalendar, Common.HelpIntegration.MainExecutableModeEnum.Help))
-        Dim thisResourceManager As New Common.ResourceManager
+        HelpProvider1.HelpNamespace = (System.AppDomain.CurrentDomain.BaseDirectory() & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.HhsCalendar, WIC.Common.HelpIntegration.MainExecutableModeEnum.Help))
+        Dim thisResourceManager As New WIC.Common.ResourceManager
         Try
             Me.Icon = thisResourceManager.GetIcon(4049D)
             Initialize()
@@ -201,8 +201,8 @@ Partial Public Class frmUpdateResourceSchedules
             If mResourceSchedule.StartTime.Trim = String.Empty Or mResourceSchedule.EndTime.Trim = String.Empty Then
                 ' if the start and end time are empty then we are adding a new record for the clinic
                 newrs = New ResourceSchedule
-                newrs.StartTime = Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.StartTime))
-                newrs.EndTime = Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.EndTime))
+                newrs.StartTime = WIC.Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.StartTime))
+                newrs.EndTime = WIC.Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.EndTime))
                 newrs.ClinicId = mResourceSchedule.ClinicId
                 newrs.AgencyId = mResourceSchedule.AgencyId
                 newrs.AppointmentResourceId = mResourceSchedule.AppointmentResourceId
@@ -210,7 +210,7 @@ Partial Public Class frmUpdateResourceSchedules
                 newrs.AvailabilityColumns = 1
                 objTranslator.toXML(newrs, strResults)
                 ' An empty existing start time is passed when adding a new schedule.
-                strResults = ServiceInstance.CalendarServices.SaveResourceSchedule(strResults, strExistingStartTime)
+                strResults = WIC.ServiceAgents.ServiceInstance.CalendarServices.SaveResourceSchedule(strResults, strExistingStartTime)
                 ' The saved schedule from the service replaces the one the caller passed in, so
                 ' ResourceSchedule returns the stored version after OK.
                 mResourceSchedule = New ResourceSchedule
@@ -219,15 +219,15 @@ Partial Public Class frmUpdateResourceSchedules
             Else
                 'When the times were updated do the Update
                 If mResourceSchedule.StartTime <> String.Empty Then
-                    strExistingStartTime = Common.Utilities.ConvertTimeToString(CDate(mResourceSchedule.StartTime))
+                    strExistingStartTime = WIC.Common.Utilities.ConvertTimeToString(CDate(mResourceSchedule.StartTime))
                 End If
-                strBizHourStartTime = Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.StartTime))
-                strBizHourEndTime = Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.EndTime))
+                strBizHourStartTime = WIC.Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.StartTime))
+                strBizHourEndTime = WIC.Common.Utilities.ConvertTimeToString(CDate(CtlTimeRange.EndTime))
                 mResourceSchedule.StartTime = strBizHourStartTime.Trim
                 mResourceSchedule.EndTime = strBizHourEndTime.Trim
                 mResourceSchedule.AvailabilityColumns = 1
                 objTranslator.toXML(mResourceSchedule, strResults)
-                strResults = ServiceInstance.CalendarServices.SaveResourceSchedule(strResults, strExistingStartTime)
+                strResults = WIC.ServiceAgents.ServiceInstance.CalendarServices.SaveResourceSchedule(strResults, strExistingStartTime)
                 mResourceSchedule = New ResourceSchedule
                 objTranslator.fromXML(strResults, mResourceSchedule)
 

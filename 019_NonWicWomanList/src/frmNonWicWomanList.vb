@@ -365,7 +365,7 @@ Public Class frmNonWicWomanList
 
             Dim referenceData As New WIC.LocalCache.LocalReferenceData
 
-            Dim serviceSites As New Utilities.ServiceSites
+            Dim serviceSites As New WIC.Utilities.ServiceSites
 
             referenceData.GetData(LocalReferenceData.TableEnum.ServiceSite, WIC.Utilities.Mapping.ServiceSiteMapping.GetMappings, serviceSites, Nothing, False)
 
@@ -507,7 +507,7 @@ Public Class frmNonWicWomanList
             If frmSetPassword.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
                 'Refetch the current user's baseline data from the database
-                Dim FromDatabase As String = ServiceInstance.SecurityServices.GetUser(authenticationManager.CurrentUser.UserId)
+                Dim FromDatabase As String = WIC.ServiceAgents.ServiceInstance.SecurityServices.GetUser(authenticationManager.CurrentUser.UserId)
                 ' The user is reloaded from the database, so only the password differs from the
                 ' stored record.
                 translator.fromXML(FromDatabase, CObj(user))
@@ -524,13 +524,13 @@ Public Class frmNonWicWomanList
                 ' instance of this form sees the new password.
                 translator = New Translator
                 translator.toXML(mUserProfile, updatedExternalString)
-                ServiceInstance.SecurityServices.SaveUserPassword(updatedExternalString)
+                WIC.ServiceAgents.ServiceInstance.SecurityServices.SaveUserPassword(updatedExternalString)
 
                 ' The current user, the thread principal and the service credentials are replaced
                 ' after the save, in that order.
                 authenticationManager.CurrentUser = user
                 System.Threading.Thread.CurrentPrincipal = WIC.Security.StaffMemberFactory.Create(user)
-                ServiceInstance.ResetSecurityCredentials()
+                WIC.ServiceAgents.ServiceInstance.ResetSecurityCredentials()
 
             End If
 
@@ -670,7 +670,7 @@ Public Class frmNonWicWomanList
             ' and the dash of mask 999-999-9999, so typing continues with the exchange.
             If Me.umeTelephone.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim.Length = 0 Then
 
-                Me.umeTelephone.Text = Clinic.Areacode
+                Me.umeTelephone.Text = NonWicWomanList.Clinic.Areacode
 
                 Me.umeTelephone.SelectionStart = 4
 
@@ -694,7 +694,7 @@ Public Class frmNonWicWomanList
             ' digits are kept, as are short values that differ from the area code. For example,
             ' "5151234" (7 digits) is cleared. This also undoes the prefill from
             ' umeTelephone_GotFocus when nothing more was typed.
-            If Me.umeTelephone.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim = Clinic.Areacode Or (Me.umeTelephone.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim.Length > 3 And Me.umeTelephone.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim.Length < 10) Then
+            If Me.umeTelephone.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim = NonWicWomanList.Clinic.Areacode Or (Me.umeTelephone.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim.Length > 3 And Me.umeTelephone.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim.Length < 10) Then
 
                 Me.umeTelephone.Text = String.Empty
 
@@ -1037,7 +1037,7 @@ Public Class frmNonWicWomanList
 
             frmNonWicWoman.FormMode = FormModeTypeEnum.Add
 
-            frmNonWicWoman.AreaCode = Clinic.Areacode
+            frmNonWicWoman.AreaCode = NonWicWomanList.Clinic.Areacode
 
             If frmNonWicWoman.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
 
@@ -1080,7 +1080,7 @@ Public Class frmNonWicWomanList
 
             frmNonWicWoman.FormMode = FormModeTypeEnum.Edit
 
-            frmNonWicWoman.AreaCode = Clinic.Areacode
+            frmNonWicWoman.AreaCode = NonWicWomanList.Clinic.Areacode
 
             If frmNonWicWoman.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
 

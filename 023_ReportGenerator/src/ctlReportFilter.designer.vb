@@ -28,7 +28,7 @@ Partial Class ctlReportFilter
         Me.grpOperator = New System.Windows.Forms.GroupBox
         Me.cboOperator = New System.Windows.Forms.ComboBox
         Me.grpValue = New System.Windows.Forms.GroupBox
-        Me.umeValue1 = New Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEditControl
+        Me.umeValue1 = New WIC.Windows.Common.UltraMaskedEditControl
         Me.PicThree = New System.Windows.Forms.PictureBox
         Me.btnOr = New System.Windows.Forms.Button
         Me.btnAnd = New System.Windows.Forms.Button
@@ -40,7 +40,7 @@ Partial Class ctlReportFilter
         Me.picTip = New System.Windows.Forms.PictureBox
         Me.PicTwo = New System.Windows.Forms.PictureBox
         Me.grpBetween = New System.Windows.Forms.GroupBox
-        Me.umeValue2 = New Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEditControl
+        Me.umeValue2 = New WIC.Windows.Common.UltraMaskedEditControl
         Me.ttInfo = New System.Windows.Forms.ToolTip(Me.components)
         Me.grpTableField.SuspendLayout()
         Me.grpOperator.SuspendLayout()
@@ -319,9 +319,9 @@ Partial Class ctlReportFilter
     Friend WithEvents PicOne As System.Windows.Forms.PictureBox
     Friend WithEvents PicThree As System.Windows.Forms.PictureBox
     Friend WithEvents PicTwo As System.Windows.Forms.PictureBox
-    Friend WithEvents umeValue1 As Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEditControl
+    Friend WithEvents umeValue1 As WIC.Windows.Common.UltraMaskedEditControl
     Friend WithEvents grpBetween As System.Windows.Forms.GroupBox
     Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
-    Friend WithEvents umeValue2 As Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEditControl
+    Friend WithEvents umeValue2 As WIC.Windows.Common.UltraMaskedEditControl
 
 End Class

@@ -12,18 +12,6 @@ Partial Public Class ExcelFNS798
 
 #Region " Properties "
 
-    Public Property AccountingPeriod As String
-
-    Public Property CertifyingOfficer As String
-
-    Public Property Telephone As String
-
-    ''' <summary>
-    ''' Read as a number, so it must be all digits. After 3 is subtracted, the first four characters
-    ''' are taken as the year and the last two as the month.
-    ''' </summary>
-    Public Property FiscalBeginDateCYM As String
-
 
 #End Region
 

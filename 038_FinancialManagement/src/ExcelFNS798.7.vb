@@ -192,7 +192,7 @@ Partial Public Class ExcelFNS798
                 .Range("A1").Select()
             End With
         Catch ex As Exception
-            Rethrow(ex)
+            WIC.Common.Utilities.Rethrow(ex)
         Finally
 
         End Try

@@ -148,7 +148,7 @@ Public Class FNS798Statement
 					' The day before the first of the next month is the last day of this
 					' month, e.g. 29 for 202402.
 					tDay = DateSerial(CloseOutYr, CloseOutMon + 1, 1).AddDays(-1).ToString(StandardDateFormat)
-					ExcelFNS798.EndDateCYMD = CloseOutYr & (CloseOutMon) & Day(CDate(tDay))
+					ExcelFNS798.EndDateCYMD = CloseOutYr & (CloseOutMon) & DateAndTime.Day(CDate(tDay))
 
 					ExcelFNS798.FiscalBeginDateCYMD = CloseOutYr & ProcessControl.FederalStartMMDD
 					ExcelFNS798.FiscalBeginDateCYM = Mid(ExcelFNS798.FiscalBeginDateCYMD, 1, 6)
@@ -159,7 +159,7 @@ Public Class FNS798Statement
 				Case 11
 					ExcelFNS798.StartDateCYMD = CloseOutYr & CStr(ProcessControl.FederalStartMMDD - 100)
 					tDay = DateSerial(CloseOutYr, CloseOutMon + 1, 1).AddDays(-1).ToString(StandardDateFormat)
-					ExcelFNS798.EndDateCYMD = CloseOutYr & (CloseOutMon) & Day(CDate(tDay))
+					ExcelFNS798.EndDateCYMD = CloseOutYr & (CloseOutMon) & DateAndTime.Day(CDate(tDay))
 
 					ExcelFNS798.FiscalBeginDateCYMD = CloseOutYr & ProcessControl.FederalStartMMDD
 					ExcelFNS798.FiscalBeginDateCYM = Mid(ExcelFNS798.FiscalBeginDateCYMD, 1, 6)
@@ -170,7 +170,7 @@ Public Class FNS798Statement
 				Case 12
 					ExcelFNS798.StartDateCYMD = CloseOutYr & ProcessControl.FederalStartMMDD
 					tDay = DateSerial(CloseOutYr, CloseOutMon + 1, 1).AddDays(-1).ToString(StandardDateFormat)
-					ExcelFNS798.EndDateCYMD = CloseOutYr & (CloseOutMon) & Day(CDate(tDay))
+					ExcelFNS798.EndDateCYMD = CloseOutYr & (CloseOutMon) & DateAndTime.Day(CDate(tDay))
 
 					ExcelFNS798.FiscalBeginDateCYMD = CloseOutYr & ProcessControl.FederalStartMMDD
 					ExcelFNS798.FiscalBeginDateCYM = Mid(ExcelFNS798.FiscalBeginDateCYMD, 1, 6)
@@ -183,7 +183,7 @@ Public Class FNS798Statement
 					' the fiscal end uses the period's own year.
 					ExcelFNS798.StartDateCYMD = (CDbl(CloseOutYr) - 1) & ProcessControl.FederalStartMMDD
 					tDay = DateSerial(CloseOutYr, CloseOutMon + 1, 1).AddDays(-1).ToString(StandardDateFormat)
-					ExcelFNS798.EndDateCYMD = CloseOutYr & (CloseOutMon) & Day(CDate(tDay))
+					ExcelFNS798.EndDateCYMD = CloseOutYr & (CloseOutMon) & DateAndTime.Day(CDate(tDay))
 
 					ExcelFNS798.FiscalBeginDateCYMD = (CDbl(CloseOutYr) - 1) & ProcessControl.FederalStartMMDD
 					ExcelFNS798.FiscalBeginDateCYM = Mid(ExcelFNS798.FiscalBeginDateCYMD, 1, 6)

@@ -131,7 +131,7 @@ Public Class Startup
             ' is set only after a login entry was recorded, so an exit is logged only for sessions
             ' whose login was logged.
             If Startup.mLogEntryId > 0 Then
-                ServiceInstance.SecurityServices.LogSystemExit(Startup.mLogEntryId)
+                WIC.ServiceAgents.ServiceInstance.SecurityServices.LogSystemExit(Startup.mLogEntryId)
             End If
 
         End Try
@@ -176,7 +176,7 @@ Public Class Startup
         ' Log the system startup
         Dim id As String = ""
         ' The service returns the new entry id as XML, and fromXML turns it back into a string.
-        id = ServiceInstance.SecurityServices.LogSystemEntry(objectAsXML)
+        id = WIC.ServiceAgents.ServiceInstance.SecurityServices.LogSystemEntry(objectAsXML)
 
         ' Extract the Object from XML.
         Dim accessLogItemId As String = ""

@@ -47,7 +47,7 @@ Public Class frmFilterJournalView
 		mFinancialsMaster = New FinancialsMaster
 		' The fund, financial account and natural account lists are all read from this master, so
 		' it must be loaded before the Load calls below.
-		lTranslator.fromXML(ServiceInstance.FinancialServices().GetFinancialsMaster(True, True, True, True, True), CObj(mFinancialsMaster))
+		lTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices().GetFinancialsMaster(True, True, True, True, True), CObj(mFinancialsMaster))
 		lTranslator = Nothing
 
 		Call LoadAccountingPeriods()
@@ -92,7 +92,7 @@ Public Class frmFilterJournalView
 
 				' The service reply is translated into a string. The period names are
 				' comma-separated, and blank pieces are skipped after trimming.
-				lTranslator.fromXML(ServiceInstance.FinancialServices().GetSortedAccountingPeriods("D"), CObj(lErrMsg))
+				lTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices().GetSortedAccountingPeriods("D"), CObj(lErrMsg))
 				lAccountingPeriods = lErrMsg.Split(Chr(44))
 
 				If lAccountingPeriods.Length > 0 Then
@@ -326,7 +326,7 @@ Public Class frmFilterJournalView
 		Dim lStaffMembers As New StaffMembers
 		Dim lTranslator As New Translator
 
-		lTranslator.fromXML(ServiceInstance.SystemServices().GetClinicStaffMembers(String.Empty, String.Empty), CObj(lStaffMembers))
+		lTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.SystemServices().GetClinicStaffMembers(String.Empty, String.Empty), CObj(lStaffMembers))
 
 		If lStaffMembers.Count > 0 Then
 			lStaffMembers.Sort("Name", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
@@ -410,7 +410,7 @@ Public Class frmFilterJournalView
 			' Val stops at the first non-digit and gives 0 for empty text, so "12a" searches
 			' journal 12 and a blank box sends 0. An ID above Integer.MaxValue makes CInt throw,
 			' which btnOK_Click reports.
-			lTransaltor.fromXML(ServiceInstance.FinancialServices().SearchJournal(lStartDate, lEndDate, CInt(Val(txtJournalID.Text)), CInt(Val(lAccountingPeriods(1))), CInt(Val(lAccountingPeriods(0))), lJournalType, CInt(Val(cboFund.SelectedValue)), CInt(Val(cboFinancialAccount.SelectedValue)), CInt(Val(cboNaturalAccount.SelectedValue)), lAgency, lStatus, lValueType, lCreatedBy), CObj(mJournalListItems))
+			lTransaltor.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices().SearchJournal(lStartDate, lEndDate, CInt(Val(txtJournalID.Text)), CInt(Val(lAccountingPeriods(1))), CInt(Val(lAccountingPeriods(0))), lJournalType, CInt(Val(cboFund.SelectedValue)), CInt(Val(cboFinancialAccount.SelectedValue)), CInt(Val(cboNaturalAccount.SelectedValue)), lAgency, lStatus, lValueType, lCreatedBy), CObj(mJournalListItems))
 			If mJournalListItems.Count > 0 Then
 				If chkSortByTransactionDate.Checked Then
 					mJournalListItems.Sort("TransactionDate", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)

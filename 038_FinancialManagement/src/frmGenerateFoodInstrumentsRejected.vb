@@ -114,7 +114,7 @@ Public Class frmGenerateFoodInstrumentsRejected
 
             Call Verify()
             ' This line is reached only when Verify raised nothing.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch exExceptionObj As Exception
 

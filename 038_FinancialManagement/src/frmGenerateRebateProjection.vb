@@ -81,7 +81,7 @@ Public Class frmGenerateRebateProjection
 
         Try
             With translator
-                .fromXML(ServiceInstance.FinancialServices.GetAllRebateSuppliers, RebateSuppliers)
+                .fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.GetAllRebateSuppliers, RebateSuppliers)
             End With
             If RebateSuppliers.Count > 0 Then
                 'Sort collection

@@ -133,7 +133,7 @@ Public Class frmJournal
                     btnDeleteEntry.Enabled = False
 
                 Case FormModeTypeEnum.View, FormModeTypeEnum.Edit
-                    xmlTranslator.fromXML(ServiceInstance.FinancialServices.GetJournalInfo(mJournalId), CType(mJournalInfo, Object))
+                    xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.GetJournalInfo(mJournalId), CType(mJournalInfo, Object))
                     Me.Text = EditTitle
                     With mJournalInfo.Journal
                         txtJournalID.Text = .JournalId.ToString
@@ -209,7 +209,7 @@ Public Class frmJournal
         Try
             cboAccountingPeriod.Items.Clear()
             allAccountingPeriods = String.Empty
-            xmlTranslator.fromXML(ServiceInstance.FinancialServices.GetSortedAccountingPeriods(ActualValueTypeCode), allAccountingPeriods)
+            xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.GetSortedAccountingPeriods(ActualValueTypeCode), allAccountingPeriods)
             accountingPeriods = allAccountingPeriods.Split(CType(",", Char))
             If accountingPeriods.Length > 0 Then
                 For x As Integer = 0 To accountingPeriods.Length - 1
@@ -448,7 +448,7 @@ Public Class frmJournal
             xmlString = String.Empty
             xmlTranslator = New Translator
             xmlTranslator.toXML(mJournalInfo.Journal, xmlString)
-            xmlTranslator.fromXML(ServiceInstance.FinancialServices.SaveJournal(xmlString), CType(mJournalInfo.Journal, BusinessObject))
+            xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.SaveJournal(xmlString), CType(mJournalInfo.Journal, BusinessObject))
             xmlTranslator = Nothing
         End If
     End Sub
@@ -470,7 +470,7 @@ Public Class frmJournal
                 xmlTranslator = New Translator
                 mJournalInfo.JournalEntries = New JournalEntries
                 mJournalInfo.JournalListItems = New JournalListItems
-                xmlTranslator.fromXML(ServiceInstance.FinancialServices.GetJournalInfo(mJournalId), CType(mJournalInfo, Object))
+                xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.GetJournalInfo(mJournalId), CType(mJournalInfo, Object))
                 xmlTranslator = Nothing
                 DisplayGridData(dgJournalEntries.CurrentCell.RowNumber)
             End If
@@ -529,7 +529,7 @@ Public Class frmJournal
             'NOTE: Retrieve list again is required to have the correct
             'display of posted items because they calculate it with the
             'same sequence number
-            xmlTranslator.fromXML(ServiceInstance.FinancialServices.GetJournalInfo(mJournalId), CType(mJournalInfo, Object))
+            xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.GetJournalInfo(mJournalId), CType(mJournalInfo, Object))
 
             DisplayGridData(dgJournalEntries.CurrentCell.RowNumber)
         Catch ex As Exception
@@ -570,7 +570,7 @@ Public Class frmJournal
                 xmlString = String.Empty
                 xmlTranslator.toXML(mSelectedJournalEntry, xmlString)
 
-                ServiceInstance.FinancialServices.DeleteJournalEntry(xmlString)
+                WIC.ServiceAgents.ServiceInstance.FinancialServices.DeleteJournalEntry(xmlString)
 
                 mJournalInfo.JournalEntries.Remove(mSelectedJournalEntry)
                 mJournalInfo.JournalListItems.RemoveAt(dgJournalEntries.CurrentCell.RowNumber)
@@ -625,7 +625,7 @@ Public Class frmJournal
                 End With
                 xmlString = String.Empty
                 xmlTranslator.toXML(CType(mJournalInfo, Object), xmlString)
-                xmlTranslator.fromXML(ServiceInstance.FinancialServices.PostJournal(xmlString), CType(mJournalInfo, Object))
+                xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.PostJournal(xmlString), CType(mJournalInfo, Object))
                 Me.DialogResult = DialogResult.OK
             Else
                 MsgBox(mResourceManager.GetString(5001D).Replace("#MSG#", "post journal"), MsgBoxStyle.Exclamation, Me.Text)
@@ -719,7 +719,7 @@ Public Class frmJournal
 
                             End With
                             xmlTranslator.toXML(newJournalEntry, xmlString)
-                            ServiceInstance.FinancialServices.SaveJournalEntry(xmlString)
+                            WIC.ServiceAgents.ServiceInstance.FinancialServices.SaveJournalEntry(xmlString)
                         Next
                     End If
                 End With
@@ -751,7 +751,7 @@ Public Class frmJournal
                                 MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, Me.Text) = MsgBoxResult.Yes Then
                         xmlString = String.Empty
                         xmlTranslator.toXML(mJournalInfo.Journal, xmlString)
-                        ServiceInstance.FinancialServices.DeleteJournal(xmlString)
+                        WIC.ServiceAgents.ServiceInstance.FinancialServices.DeleteJournal(xmlString)
                         Me.DialogResult = DialogResult.OK
                     End If
                 Else

@@ -77,7 +77,7 @@ Public Class frmJournalTransaction
             Icon = mResourceManager.GetIcon(ApplicationIconEnum.FinancialManagementSystem)
             ' Master data is fetched from the service each time the dialog opens. Funds and
             ' natural accounts are bound from this copy.
-            lTranslator.fromXML(ServiceInstance.FinancialServices.GetFinancialsMaster(True, True, True, True, True), mFinancialsMaster)
+            lTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.GetFinancialsMaster(True, True, True, True, True), mFinancialsMaster)
             LoadFunds()
             LoadNaturalAccounts()
             LoadAgencies()
@@ -280,30 +280,30 @@ Public Class frmJournalTransaction
 
             'Transaction Date validation
             If uccTransactionDate.Value Is DBNull.Value Then
-                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceMessageEnum.DateRequired).Replace("{Control Label}", "Transaction Date"), "", CStr(uccTransactionDate.Tag))
+                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceManager.ResourceMessageEnum.DateRequired).Replace("{Control Label}", "Transaction Date"), "", CStr(uccTransactionDate.Tag))
             Else
                 lTransactionDate = CDate(uccTransactionDate.Value)
                 ' The date must fall in the journal's period month and year. With period 12 and
                 ' year 2001, 15/12/2001 passes and 01/01/2002 fails.
                 If lTransactionDate.Month <> mJournal.AccountingPeriod Or lTransactionDate.Year <> mJournal.AccountingYear Then
-                    lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceMessageEnum.DateOutBoundOfPeriodYear), "", CStr(uccTransactionDate.Tag))
+                    lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceManager.ResourceMessageEnum.DateOutBoundOfPeriodYear), "", CStr(uccTransactionDate.Tag))
                 End If
             End If
             'Fund validation
             If cboFund.Text.Equals(String.Empty) Then
-                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceMessageEnum.SelectionRequired).Replace("{Control Label}", "Fund"), "", CStr(cboFund.Tag))
+                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceManager.ResourceMessageEnum.SelectionRequired).Replace("{Control Label}", "Fund"), "", CStr(cboFund.Tag))
             End If
             'Financial Account validation
             If cboFinancialAccount.Text.Equals(String.Empty) Then
-                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceMessageEnum.SelectionRequired).Replace("{Control Label}", "Financial Account"), "", CStr(cboFinancialAccount.Tag))
+                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceManager.ResourceMessageEnum.SelectionRequired).Replace("{Control Label}", "Financial Account"), "", CStr(cboFinancialAccount.Tag))
             End If
             'Natural Account validation
             If cboNaturalAccount.Text.Equals(String.Empty) Then
-                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceMessageEnum.SelectionRequired).Replace("{Control Label}", "Natural Account"), "", CStr(cboNaturalAccount.Tag))
+                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceManager.ResourceMessageEnum.SelectionRequired).Replace("{Control Label}", "Natural Account"), "", CStr(cboNaturalAccount.Tag))
             End If
             'Agency Validation
             If Not cboNaturalAccount.Text.Equals(String.Empty) AndAlso mFinancialsMaster.NaturalAccounts(cboNaturalAccount.SelectedIndex).IsAgencyRequired AndAlso cboAgency.SelectedIndex <= 0 Then
-                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceMessageEnum.SelectionRequired).Replace("{Control Label}", "Agency"), "", CStr(cboAgency.Tag))
+                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceManager.ResourceMessageEnum.SelectionRequired).Replace("{Control Label}", "Agency"), "", CStr(cboAgency.Tag))
             End If
             'Debit/Credit Amount Validation
             mDebitAmount = CDec(uneDebit.Value)
@@ -311,14 +311,14 @@ Public Class frmJournalTransaction
             ' Exactly one side must carry an amount. Both zero is rejected, and so are both
             ' positive.
             If mDebitAmount = 0 And mCreditAmount = 0 Then
-                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceMessageEnum.InputDebitCreditAmount), "", "")
+                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceManager.ResourceMessageEnum.InputDebitCreditAmount), "", "")
             End If
             If mDebitAmount > 0 And mCreditAmount > 0 Then
-                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceMessageEnum.InputDebitCreditAmount), "", "")
+                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceManager.ResourceMessageEnum.InputDebitCreditAmount), "", "")
             End If
             'Transaction Description validation
             If txtTransactionDesc.Text.Trim.Equals(String.Empty) Then
-                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceMessageEnum.ValueRequired).Replace("{Control Label}", "Transaction Description"), "", CStr(txtTransactionDesc.Tag))
+                lRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(WIC.Common.ResourceManager.ResourceMessageEnum.ValueRequired).Replace("{Control Label}", "Transaction Description"), "", CStr(txtTransactionDesc.Tag))
             End If
         Catch lException As Exception
             ' Any failure during the checks is reported as one more rule rather than escaping on
@@ -401,7 +401,7 @@ Public Class frmJournalTransaction
             lTranslator.toXML(mSelectedJournalEntry, lDest)
             ' The service's reply is read back into the entry, so values set by the save replace
             ' what the form sent.
-            lTranslator.fromXML(ServiceInstance.FinancialServices.SaveJournalEntry(lDest), mSelectedJournalEntry)
+            lTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.SaveJournalEntry(lDest), mSelectedJournalEntry)
             ' The counter advances after each successful save, so the next Add made in this same
             ' dialog gets the following number: 9 in the example above.
             mJournalLastSeqNumber = mJournalLastSeqNumber + 1

@@ -241,12 +241,12 @@ Public Class frmPrintRebateInvoice
                     reportData = New WIC.Reporting.ReportData
                     ' The invoice and its cover letter are built from the same invoice ID, period,
                     ' counts, reference and heading.
-                    translator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices().GetRebateInvoiceReportData(CType(invokedFrom, WIC.ServiceAgents.FinancialServices.InvokedFromTypeEnum), Me.mInvoiceId, Me.SelectedAccountingPeriod, CInt(Me.txtNumberOfBreastFedInfants.Text.ToString), CInt(Me.txtNumberOfNonBreastFedInfants.Text.ToString), Me.txtExpressMailReference.Text.Trim, reportHeading, isNew), CType(reportData, Object))
+                    translator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices().GetRebateInvoiceReportData(CType(invokedFrom, WIC.Common.InvokedFromTypeEnum), Me.mInvoiceId, Me.SelectedAccountingPeriod, CInt(Me.txtNumberOfBreastFedInfants.Text.ToString), CInt(Me.txtNumberOfNonBreastFedInfants.Text.ToString), Me.txtExpressMailReference.Text.Trim, reportHeading, isNew), CType(reportData, Object))
 
                     translator = New DRALENIA.BPDS.DataAccess.Translator
 
                     ReportDataCoverLetter = New WIC.Reporting.ReportData
-                    translator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices().GetPrintCoverLetterReportData(CType(invokedFrom, WIC.ServiceAgents.FinancialServices.InvokedFromTypeEnum), Me.mInvoiceId, Me.SelectedAccountingPeriod, CInt(Me.txtNumberOfBreastFedInfants.Text.ToString), CInt(Me.txtNumberOfNonBreastFedInfants.Text.ToString), Me.txtExpressMailReference.Text.Trim, reportHeading, isNew), CType(ReportDataCoverLetter, Object))
+                    translator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices().GetPrintCoverLetterReportData(CType(invokedFrom, WIC.Common.InvokedFromTypeEnum), Me.mInvoiceId, Me.SelectedAccountingPeriod, CInt(Me.txtNumberOfBreastFedInfants.Text.ToString), CInt(Me.txtNumberOfNonBreastFedInfants.Text.ToString), Me.txtExpressMailReference.Text.Trim, reportHeading, isNew), CType(ReportDataCoverLetter, Object))
 
                     rebateInvoiceReport = New WIC.FinancialManagement.RebateInvoiceReportDefinition(reportData.GetReportData, reportData.GetReportParameters)
                     rebateInvoiceCoverLetterReport = New WIC.FinancialManagement.RebateInvoiceLetterReportDefinition(ReportDataCoverLetter.GetReportData, ReportDataCoverLetter.GetReportParameters)

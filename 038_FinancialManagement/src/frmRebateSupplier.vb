@@ -558,7 +558,7 @@ Public Class frmRebateSupplier
             ' Email is optional. It is checked only when the box is not empty, and the text is not
             ' trimmed first.
             If txtEmailAddress.Text <> String.Empty Then
-                If Not WIC.Common.Utilities.ValidateEmail(txtEmailAddress.Text) Then
+                If Not WIC.Common.Utilities.IsEmailAddressValid(txtEmailAddress.Text) Then
                     lRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResourceManager.GetString(10507).Replace("{Control Label}", CStr(txtEmailAddress.Tag)), "", CType(txtEmailAddress.Tag, String))
                 End If
             End If

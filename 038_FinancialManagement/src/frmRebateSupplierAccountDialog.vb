@@ -396,7 +396,7 @@ Public Class frmRebateSupplierAccountDialog
                     mfrmRebateAccountTransaction.RebateAccountTransaction = rebateAccountTransaction
                     ' Review mode opens the shared transaction dialog without editing, and its
                     ' result is ignored.
-                    mfrmRebateAccountTransaction.FormMode = FormModeTypeEnum.Review
+                    mfrmRebateAccountTransaction.FormMode = FormModeTypeEnum.View
 
                     mfrmRebateAccountTransaction.ShowDialog()
                 Else

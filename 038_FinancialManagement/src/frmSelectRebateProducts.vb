@@ -114,7 +114,7 @@ Public Class frmSelectRebateProducts
         With mSelectedAgreement
             mSelectedProducts = New RebateManufacturerProducts
             ' Products are limited to the agreement's supplier and base food category.
-            mTranslator.fromXML(ServiceInstance.FinancialServices.GetRebateManufacturerProducts(.SupplierId, .BaseFoodCategoryId), mSelectedProducts)
+            mTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.GetRebateManufacturerProducts(.SupplierId, .BaseFoodCategoryId), mSelectedProducts)
         End With
 
         ' The old data source and table styles are cleared first because Initialize runs again
@@ -125,7 +125,7 @@ Public Class frmSelectRebateProducts
         dgSelectRebateProducts.TableStyles.Clear()
 
         mSelectedAgreementItems = New RebateAgreementItems
-        mTranslator.fromXML(ServiceInstance.FinancialServices.GetRebateAgreementItems(mSelectedAgreement.SupplierId, mSelectedAgreement.AgreementId), mSelectedAgreementItems)
+        mTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.GetRebateAgreementItems(mSelectedAgreement.SupplierId, mSelectedAgreement.AgreementId), mSelectedAgreementItems)
 
         ' DT708
         ' Load the list of Rebate Agreement Item Rxs that have been saved to the database for the
@@ -133,7 +133,7 @@ Public Class frmSelectRebateProducts
         mTranslator = New Translator
         ' A fresh collection on each load drops any rows deleted since the last load.
         mRebateAgreementItemRxs = New RebateAgreementItemRxs
-        mTranslator.fromXML(ServiceInstance.FinancialServices.GetRebateAgreementItemRxs(mSelectedAgreement.SupplierId, mSelectedAgreement.AgreementId), mRebateAgreementItemRxs)
+        mTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.FinancialServices.GetRebateAgreementItemRxs(mSelectedAgreement.SupplierId, mSelectedAgreement.AgreementId), mRebateAgreementItemRxs)
         ' DT708
 
         LoadGridLayout()
@@ -406,13 +406,13 @@ Public Class frmSelectRebateProducts
                         ' Each Rx row is deleted on the server before it is removed locally. If
                         ' the service call throws, the local list still holds the row.
                         mTranslator.toXML(mRebateAgreementItemRxs(i), itemRxXml)
-                        ServiceInstance.FinancialServices.DeleteRebateAgreementItemRx(itemRxXml)
+                        WIC.ServiceAgents.ServiceInstance.FinancialServices.DeleteRebateAgreementItemRx(itemRxXml)
                         mRebateAgreementItemRxs.Delete(i)
                     End If
                 Next
                 ' DT708
 
-                ServiceInstance.FinancialServices.DeleteRebateAgreementItem(agreementItemXml)
+                WIC.ServiceAgents.ServiceInstance.FinancialServices.DeleteRebateAgreementItem(agreementItemXml)
                 mSelectedAgreementItems.Remove(mSelectedRebateAgreementItem)
 
                 ' Reloads products, items and Rx rows from the service so the Selected column

@@ -182,7 +182,7 @@ Public Class frmFoodInstrumentEdit
         Me.HelpProvider1.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.TopicId)
         Me.HelpProvider1.SetHelpKeyword(Me, "12600")
 
-		Dim XMLString As String = ServiceInstance.VendorServices().GetFoodInstrumentTypes(mFoodInstrumentTypeId)
+		Dim XMLString As String = WIC.ServiceAgents.ServiceInstance.VendorServices().GetFoodInstrumentTypes(mFoodInstrumentTypeId)
 
 		'populate the food instrument type object with data from the service.
 		Me.mTranslator.fromXML(XMLString, mFoodInstrumentType)

@@ -174,7 +174,7 @@ Public Class frmFoodInstrumentTypes
             ' One service call fetches the food items for every type on this page. The result
             ' replaces mFoodInstrumentTypeFoodItems, so btnEdit_Click can only find rows for types
             ' on the page currently shown.
-            FoodInstrumentTypeFoodItemsXML = ServiceInstance.VendorServices.GetFoodInstrumentTypeFoodItemsSet(FoodInstrumentTypes)
+            FoodInstrumentTypeFoodItemsXML = WIC.ServiceAgents.ServiceInstance.VendorServices.GetFoodInstrumentTypeFoodItemsSet(FoodInstrumentTypes)
 
             mFoodInstrumentTypeFoodItems = New FoodInstrumentTypeFoodItems()
             TranslatorService.fromXML(FoodInstrumentTypeFoodItemsXML, mFoodInstrumentTypeFoodItems)

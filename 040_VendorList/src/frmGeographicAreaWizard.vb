@@ -55,8 +55,8 @@ Public Class frmGeographicAreaWizard
             mStep1Control = New ctlGeographicAreaWizardStep1
             Me.HelpProvider1.SetHelpKeyword(Me, "24400")
             ' The mode and area data are reloaded on every return to step 1, not kept from before.
-            mStep1Control.GeographicAreaMode = VendorServicesAgent().GetVendorGeographicAreaMode
-            mStep1Control.DSVendorGeographicalAreas = VendorServicesAgent().GetVendorGeographicalAreas
+            mStep1Control.GeographicAreaMode = Instance.VendorServicesAgent().GetVendorGeographicAreaMode
+            mStep1Control.DSVendorGeographicalAreas = Instance.VendorServicesAgent().GetVendorGeographicalAreas
             Me.Controls.Add(mStep1Control)
             Me.btnBack.Visible = False
             Me.mStepNumber = "1"
@@ -105,8 +105,8 @@ Public Class frmGeographicAreaWizard
                 ' The label shows the grid's name for the area. FinishClick later adds this label
                 ' to the list when step 2 has selected vendors.
                 mStep2Control.lblSelectedArea.Text = CStr(SelectedRow.Cells(CustomNameColumnName).Value)
-                Me.mStep2Control.DSAllVendors = VendorServicesAgent().GetAllVendorsWithAreas(CInt(SelectedRow.Cells(CustomAreaIdColumnName).Value))
-                Me.mStep2Control.DSSelectedVendors = VendorServicesAgent().GetSelectedVendorWithArea(CInt(SelectedRow.Cells(CustomAreaIdColumnName).Value))
+                Me.mStep2Control.DSAllVendors = Instance.VendorServicesAgent().GetAllVendorsWithAreas(CInt(SelectedRow.Cells(CustomAreaIdColumnName).Value))
+                Me.mStep2Control.DSSelectedVendors = Instance.VendorServicesAgent().GetSelectedVendorWithArea(CInt(SelectedRow.Cells(CustomAreaIdColumnName).Value))
                 Me.Controls.Add(mStep2Control)
                 Me.btnNext.Text = "&Finish"
                 Me.mStepNumber = "2"
@@ -167,9 +167,9 @@ Public Class frmGeographicAreaWizard
                 If Me.mStep1Control.HasChanges Then
                     ' The service returns the saved mode and dataset, and they replace the local
                     ' copies so the control shows what was stored.
-                    Me.mStep1Control.GeographicAreaMode = VendorServicesAgent.SaveVendorGeographicAreaMode(Me.mStep1Control.GeographicAreaMode)
+                    Me.mStep1Control.GeographicAreaMode = Instance.VendorServicesAgent.SaveVendorGeographicAreaMode(Me.mStep1Control.GeographicAreaMode)
 
-                    Me.mStep1Control.DSVendorGeographicalAreas = VendorServicesAgent.SaveVendorGeographicalAreas(Me.mStep1Control.DSVendorGeographicalAreas)
+                    Me.mStep1Control.DSVendorGeographicalAreas = Instance.VendorServicesAgent.SaveVendorGeographicalAreas(Me.mStep1Control.DSVendorGeographicalAreas)
                     Me.mStep1Control.BeingRefreshed = True
                     Me.mStep1Control.RefreshData()
                 End If
@@ -187,8 +187,8 @@ Public Class frmGeographicAreaWizard
                 If Me.mStep2Control.HasChanges Then
                     ' Both vendor datasets go through the same save call, and each is replaced by
                     ' what the service returns.
-                    Me.mStep2Control.DSAllVendors = VendorServicesAgent.SaveVendorsWithAreas(Me.mStep2Control.DSAllVendors)
-                    Me.mStep2Control.DSSelectedVendors = VendorServicesAgent.SaveVendorsWithAreas(Me.mStep2Control.DSSelectedVendors)
+                    Me.mStep2Control.DSAllVendors = Instance.VendorServicesAgent.SaveVendorsWithAreas(Me.mStep2Control.DSAllVendors)
+                    Me.mStep2Control.DSSelectedVendors = Instance.VendorServicesAgent.SaveVendorsWithAreas(Me.mStep2Control.DSSelectedVendors)
                 End If
 
                 Me.mStep2Control.HasChanges = False
@@ -398,7 +398,7 @@ Public Class frmGeographicAreaWizard
 
                     'Verify that each area has at least one vendor assigned.
                     Dim ads As dsVendorGeographicalAreas
-                    ads = VendorServicesAgent.GetVendorGeographicalAreas
+                    ads = Instance.VendorServicesAgent.GetVendorGeographicalAreas
                     For Each acctRow As dsVendorGeographicalAreas.CustomAreasRow In ads.CustomAreas.Rows
                         If acctRow.ACTIVE = "Y" Then
                             Dim searchString As String

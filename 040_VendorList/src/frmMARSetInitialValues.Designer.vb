@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMARSetInitialValues
-    Inherits DRALENIA.NORTARIX.Windows.Forms.Form
+    Inherits DRALENIA.BPDS.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

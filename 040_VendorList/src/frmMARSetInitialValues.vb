@@ -1,5 +1,5 @@
-Imports DRALENIA.NORTARIX.Windows.Forms
-Imports DRALENIA.NORTARIX.DataAccess
+Imports DRALENIA.BPDS.Windows.Forms
+Imports DRALENIA.BPDS.DataAccess
 Imports WIC.Common
 Imports WIC.Vendor
 Imports WIC.Vendor.RDGCommon
@@ -7,7 +7,7 @@ Imports WIC.Windows.Vendor
 Imports WIC.ServiceAgents.ServiceInstance
 Imports System.Data.SqlClient
 Public Class frmMARSetInitialValues
-	Inherits DRALENIA.NORTARIX.Windows.Forms.Form
+	Inherits DRALENIA.BPDS.Windows.Forms.Form
 
     ''' <summary>
     ''' Grid column names are looked up without regard to case, so "CurrentMar" finds the designer
@@ -93,7 +93,7 @@ Public Class frmMARSetInitialValues
         Dim trans As New Translator
         mPeerGroups = New PeerGroups
 
-        trans.fromXML(VendorServices().GetPeerGroups, CType(mPeerGroups, DRALENIA.NORTARIX.BusinessObjectCollection))
+        trans.fromXML(VendorServices().GetPeerGroups, CType(mPeerGroups, DRALENIA.BPDS.BusinessObjectCollection))
 
         RemoveUnneededPeerGroups()
 

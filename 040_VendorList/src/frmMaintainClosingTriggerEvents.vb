@@ -133,7 +133,7 @@ Public Class frmMaintainClosingTriggerEvents
 
                     dsActivities.Tables.Add(dtActivities)
 
-                    ServiceInstance.VendorServices().SaveClosingFollowupActivity(dsActivities)
+                    WIC.ServiceAgents.ServiceInstance.VendorServices().SaveClosingFollowupActivity(dsActivities)
 
                     Dim Files As String
                     Files = ".\OpenCloseFollowupColors.ini"
@@ -327,7 +327,7 @@ Public Class frmMaintainClosingTriggerEvents
                                 ' The message is added once however many rows fail, so FormRules
                                 ' holds at most one entry from this loop.
                                 If FormRules.IndexOf(msg) < 0 Then
-                                    FormRules.Add(Rule.LevelTypeEnum.Severe, msg, "", "")
+                                    FormRules.Add(BPDS.Rule.LevelTypeEnum.Severe, msg, "", "")
                                     row.Cells(2).ErrorText = msg
                                 End If
                             End If
@@ -344,16 +344,16 @@ Public Class frmMaintainClosingTriggerEvents
                 If Counter > 0 Then
                     FormRules = New BPDS.Rules
                     If Counter = 1 Then
-                        FormRules.Add(Rule.LevelTypeEnum.Severe, ResourceManager.GetString(10603, SourceMsg), "", "")
+                        FormRules.Add(BPDS.Rule.LevelTypeEnum.Severe, ResourceManager.GetString(10603, SourceMsg), "", "")
                     ElseIf Counter > 1 Then
-                        FormRules.Add(Rule.LevelTypeEnum.Severe, ResourceManager.GetString(10623, SourceMsg & "s"), "", "")
+                        FormRules.Add(BPDS.Rule.LevelTypeEnum.Severe, ResourceManager.GetString(10623, SourceMsg & "s"), "", "")
                     End If
                 End If
 
             End If
 
         Catch ex As Exception
-            FormRules.Add(Rule.LevelTypeEnum.Severe, ex.Message, "", "")
+            FormRules.Add(BPDS.Rule.LevelTypeEnum.Severe, ex.Message, "", "")
         Finally
             rm = Nothing
             ' Any rule makes this Finally throw, so btnSave_Click skips the service call and the
@@ -480,7 +480,7 @@ Public Class frmMaintainClosingTriggerEvents
 
                 Dim Msg As String = String.Format(mResourceManager.GetString(5109), "edit", "Closing Trigger for Events")
                 e.Cancel = True
-                RaiseBusinessException(Rule.LevelTypeEnum.Severe, Msg, "", "")
+                RaiseBusinessException(BPDS.Rule.LevelTypeEnum.Severe, Msg, "", "")
 
             End If
 

@@ -229,9 +229,9 @@ Public Class frmMaintainFoodPriceMultipliers
         Dim ds As DataSet = Nothing
         Try
             If UsePriceSurveyByDistributionItem Then
-                ds = FoodInstrumentServiceAgent().GetMultipliers(Nothing, UsePriceSurveyByDistributionItem, Nothing, Nothing)
+                ds = Instance.FoodInstrumentServiceAgent().GetMultipliers(Nothing, UsePriceSurveyByDistributionItem, Nothing, Nothing)
             ElseIf UsePriceSurveyByUPC Then
-                ds = FoodInstrumentServiceAgent().GetMultipliers(Nothing, Nothing, UsePriceSurveyByUPC, Nothing)
+                ds = Instance.FoodInstrumentServiceAgent().GetMultipliers(Nothing, Nothing, UsePriceSurveyByUPC, Nothing)
             End If
 
             If ds IsNot Nothing Then
@@ -662,7 +662,7 @@ Public Class frmMaintainFoodPriceMultipliers
                     childFoodItemIDList.Append("" & dgvRow.Cells(dgvCols.ChildFoodItemID).Value)
                 End If
             Next
-            dset = FoodInstrumentServiceAgent().CheckVendorFoodPriceMultipliers(distributionList.ToString, childFoodItemIDList.ToString)
+            dset = Instance.FoodInstrumentServiceAgent().CheckVendorFoodPriceMultipliers(distributionList.ToString, childFoodItemIDList.ToString)
             If dset IsNot Nothing AndAlso dset.Tables.Count > 0 AndAlso dset.Tables(0).Rows.Count > 0 Then
                 Success = "" & dset.Tables(0).Rows(0).Item("SUCCESS")
                 Message = "" & dset.Tables(0).Rows(0).Item("MESSAGE")
@@ -1447,7 +1447,7 @@ Public Class frmMaintainFoodPriceMultipliers
                         FoodInstrumentsData.FoodPriceMultiplier.Rows.Add(NewRow)
                     End If
 
-                    FoodInstrumentServiceAgent().SaveVendorFoodPriceMultiplier(FoodInstrumentsData)
+                    Instance.FoodInstrumentServiceAgent().SaveVendorFoodPriceMultiplier(FoodInstrumentsData)
 
                     ' Cleared before Close so that FormClosing does not ask again.
                     mHasChanges = False

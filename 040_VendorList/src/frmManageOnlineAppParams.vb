@@ -93,11 +93,12 @@ Public Class frmManageOnlineAppParams
 
         ' TabStop is cleared on every top-level control here and given back to the combo and the
         ' three buttons at the end of this method.
-        On Error Resume Next
         For Each ctl As Control In Me.Controls
-            ctl.TabStop = False
+            Try
+                ctl.TabStop = False
+            Catch
+            End Try
         Next
-        On Error GoTo 0
 
         With pnlControls
 

@@ -640,7 +640,7 @@ Public Class frmMonitoringVisitManagement
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Try
-            DialogResult = Windows.Forms.DialogResult.Cancel
+            DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         Catch Ex As Exception
             HandleException(Ex, Me.Text)
@@ -689,7 +689,7 @@ Public Class frmMonitoringVisitManagement
                             frmScheduleMonitoringVisit.FormMode = WIC.Windows.Common.FormModeTypeEnum.View
                         End If
 
-                        If frmScheduleMonitoringVisit.ShowDialog = Windows.Forms.DialogResult.OK Then
+                        If frmScheduleMonitoringVisit.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                             DateChanged = True
                             'update dataset
                             With CType(row.DataBoundItem.Row, WIC.Vendor.dsMonitoringVisit.VendorsRow)

@@ -61,7 +61,7 @@ Partial Public Class frmPeerGroupPricing
             Dim translator As New DRALENIA.BPDS.DataAccess.Translator
 
             mPeerGroups = New PeerGroups
-            translator.FromXML(ServiceInstance.VendorServices.GetPeerGroups(
+            translator.FromXML(WIC.ServiceAgents.ServiceInstance.VendorServices.GetPeerGroups(
                ), mPeerGroups)
 
             If mPeerGroups.Count > 0 Then
@@ -169,7 +169,7 @@ Partial Public Class frmPeerGroupPricing
                     Dim result As String = String.Empty
                     ' An empty string means success. Any other text counts as failure, and the
                     ' text itself is not shown to the user.
-                    result = ServiceInstance.VendorServices.RecalculateAllPeerPrices()
+                    result = WIC.ServiceAgents.ServiceInstance.VendorServices.RecalculateAllPeerPrices()
                     'Check to see if something wrong happens while updating; in that case show the error message.
                     If Not result.Equals(String.Empty) Then
                         MsgBox("The recalculation failed.  No peer group pricing records were updated.  Please contact the Help Desk.", MsgBoxStyle.Information, Me.Text)

@@ -385,7 +385,7 @@ Public Class frmScheduleGroupTraining
 
         mVendorTrainingListItems = New VendorTrainingListItems
 
-        reportXml = ServiceInstance.VendorServices.SearchTraining(Me.umeVendorID.Text.Trim, storeTypes, peerGroups, status, countyCode, city, Me.umeZIP.Text.Trim)
+        reportXml = WIC.ServiceAgents.ServiceInstance.VendorServices.SearchTraining(Me.umeVendorID.Text.Trim, storeTypes, peerGroups, status, countyCode, city, Me.umeZIP.Text.Trim)
 
         translator.fromXML(reportXml, mVendorTrainingListItems)
 
@@ -471,7 +471,7 @@ Public Class frmScheduleGroupTraining
         TrainingType1 = cboTypeOfTraining.SelectedValue
         ' Fetches training already scheduled for this type on this date. The loop below checks
         ' each selected vendor against it by VendorId.
-        trainingScheduledXML = ServiceInstance.VendorServices.GetTrainingScheduledListItems(TrainingType1, CType(uccTrainingDate.Value, String))
+        trainingScheduledXML = WIC.ServiceAgents.ServiceInstance.VendorServices.GetTrainingScheduledListItems(TrainingType1, CType(uccTrainingDate.Value, String))
         translator.fromXML(trainingScheduledXML, trainingScheduledList)
         vendorList = New VendorTrainingListItems
 
@@ -617,7 +617,7 @@ Public Class frmScheduleGroupTraining
             ' The returned list replaces vendorList. Letters and roster therefore work from the
             ' items the service sends back, including each VendorEvent, and not from the rows
             ' selected in the grid.
-            trainingScheduledItemsReturnValueXML = ServiceInstance.VendorServices.SaveScheduledTraining(trainingListString, trainScheduledItemsXml, specialTrainingAsXML, False)
+            trainingScheduledItemsReturnValueXML = WIC.ServiceAgents.ServiceInstance.VendorServices.SaveScheduledTraining(trainingListString, trainScheduledItemsXml, specialTrainingAsXML, False)
             translator.fromXML(trainingScheduledItemsReturnValueXML, vendorList)
 
 
@@ -628,7 +628,7 @@ Public Class frmScheduleGroupTraining
                 sendLettersDialog.HasMultipleParentEvents = True
                 sendLettersDialog.VendorLetterType = letterType
 
-                If sendLettersDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If sendLettersDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     Dim trainingScheduledItemprint As New TrainingScheduledItem
                     Dim eventData As New WIC.Vendor.VendorEvents
 
@@ -644,7 +644,7 @@ Public Class frmScheduleGroupTraining
                         vendinfos = New VendorInfos
                         eventData = New VendorEvents
 
-                        vendorXML = ServiceInstance.VendorServices.GetVendor(vendorItem.VendorId)
+                        vendorXML = WIC.ServiceAgents.ServiceInstance.VendorServices.GetVendor(vendorItem.VendorId)
                         vendinfo.Vendor = CType(Utilities.FromXMLToObject(vendorXML, vendinfo.Vendor.GetType), Vendor_App)
                         vendinfos.Add(vendinfo)
                         eventData.Add(vendorItem.VendorEvent)
@@ -740,7 +740,7 @@ Public Class frmScheduleGroupTraining
             translator = New Translator
             ' The profile is looked up for the current thread principal. Its first and last name
             ' become the roster's parUser value.
-            userProfileXml = ServiceInstance.SystemServices.GetUserProfile(System.Threading.Thread.CurrentPrincipal.Identity.Name)
+            userProfileXml = WIC.ServiceAgents.ServiceInstance.SystemServices.GetUserProfile(System.Threading.Thread.CurrentPrincipal.Identity.Name)
             translator.fromXML(userProfileXml, mUserProfile)
 
             mUserName = mUserProfile.FirstName + " " + mUserProfile.LastName

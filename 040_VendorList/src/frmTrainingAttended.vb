@@ -169,7 +169,7 @@ Public Class frmTrainingAttended
 
         ' Text is used rather than Value, so the service receives the date in the control's
         ' MM/dd/yyyy format.
-        trainingScheduledItemsXML = ServiceInstance.VendorServices.GetTrainingScheduledListItems(cboTypeOfTraining.SelectedValue, uccTrainingDate.Text)
+        trainingScheduledItemsXML = WIC.ServiceAgents.ServiceInstance.VendorServices.GetTrainingScheduledListItems(cboTypeOfTraining.SelectedValue, uccTrainingDate.Text)
 
         Dim trans As Translator = New Translator
         trans.fromXML(trainingScheduledItemsXML, mTrainingScheduledItems)
@@ -266,7 +266,7 @@ Public Class frmTrainingAttended
             violationDesc = cboViolationIfTrainingNotAttended.Text
         End If
 
-        Dim trainingAttendedXML As String = ServiceInstance.VendorServices.SaveTrainingAttended(trainingScheduledItemsXML, cboTypeOfTraining.Text, CType(cboViolationIfTrainingNotAttended.SelectedValue, String), cboViolationIfTrainingNotAttended.Text, cboTypeOfTraining.SelectedValue, authManager.CurrentUser.UserId)
+        Dim trainingAttendedXML As String = WIC.ServiceAgents.ServiceInstance.VendorServices.SaveTrainingAttended(trainingScheduledItemsXML, cboTypeOfTraining.Text, CType(cboViolationIfTrainingNotAttended.SelectedValue, String), cboViolationIfTrainingNotAttended.Text, cboTypeOfTraining.SelectedValue, authManager.CurrentUser.UserId)
 
         ' A null or blank reply skips parsing, leaving the activity empty.
         If Not trainingAttendedXML Is Nothing AndAlso Len(trainingAttendedXML.Trim) > 0 Then

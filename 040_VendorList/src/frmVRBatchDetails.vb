@@ -82,7 +82,7 @@ Public Class frmVRBatchDetails
 
                 'Load Batch Master for VoucherBatch
                 mVoucherBatch = New WIC.Vendor.VoucherBatch()
-                strXML = ServiceInstance.VendorServices.GetVoucherBatch(CInt(mVoucherBatchID))
+                strXML = WIC.ServiceAgents.ServiceInstance.VendorServices.GetVoucherBatch(CInt(mVoucherBatchID))
                 translator.fromXML(strXML, mVoucherBatch)
                 txtStampNumber.Text = mVoucherBatch.StampNumber
                 txtVendorId.Text = mVoucherBatch.VendorID
@@ -192,7 +192,7 @@ Public Class frmVRBatchDetails
         Dim strXML As String
 
         Try
-            strXML = ServiceInstance.VendorServices.GetVendorsForComboBox()
+            strXML = WIC.ServiceAgents.ServiceInstance.VendorServices.GetVendorsForComboBox()
             translator.fromXML(strXML, mVendorComboItems)
             translator = Nothing
             ' A blank item lets the combo show no vendor. With an empty TradeName, it sorts ahead
@@ -261,7 +261,7 @@ Public Class frmVRBatchDetails
 
             mVoucherBatchVouchers.Clear()
 
-            strResultsXML = ServiceInstance.VendorServices.SearchForVoucherBatchVouchers(mVoucherBatchID)
+            strResultsXML = WIC.ServiceAgents.ServiceInstance.VendorServices.SearchForVoucherBatchVouchers(mVoucherBatchID)
 
             translator.fromXML(strResultsXML, mVoucherBatchVouchers)
             translator = Nothing
@@ -322,7 +322,7 @@ Public Class frmVRBatchDetails
             objVoucherBatch.TotalPaidAmt = dTotalPaidAmt
 
             translator.toXML(objVoucherBatch, strXML)
-            strReturnXML = ServiceInstance.VendorServices.UpdateVoucherBatchTotals(strXML)
+            strReturnXML = WIC.ServiceAgents.ServiceInstance.VendorServices.UpdateVoucherBatchTotals(strXML)
             translator.fromXML(strReturnXML, objVoucherBatch)
         Catch ex As Exception
             HandleException(ex, Me.Text)
@@ -506,7 +506,7 @@ Public Class frmVRBatchDetails
             Try
                 objVoucherBatchVoucher = mVoucherBatchVouchers.Item(dgVouchers.CurrentCell.RowNumber)
 
-                ServiceInstance.VendorServices.DeleteVoucherFromBatch(objVoucherBatchVoucher.VoucherBatchID, objVoucherBatchVoucher.VoucherReconciliationId)
+                WIC.ServiceAgents.ServiceInstance.VendorServices.DeleteVoucherFromBatch(objVoucherBatchVoucher.VoucherBatchID, objVoucherBatchVoucher.VoucherReconciliationId)
 
                 ' This reloads the list so that the grid no longer shows the deleted voucher.
                 Search() 'Required to show the updated list of Voucher Batch Vouchers
@@ -599,7 +599,7 @@ Public Class frmVRBatchDetails
                 trans = New DRALENIA.BPDS.DataAccess.Translator()
                 strXML = String.Empty
                 trans.toXML(mVoucherBatch, strXML)
-                trans.fromXML(ServiceInstance.VendorServices.SaveVoucherBatch(strXML), mVoucherBatch)
+                trans.fromXML(WIC.ServiceAgents.ServiceInstance.VendorServices.SaveVoucherBatch(strXML), mVoucherBatch)
                 trans = Nothing
             End If
 
@@ -708,7 +708,7 @@ Public Class frmVRBatchDetails
                 trans = New DRALENIA.BPDS.DataAccess.Translator()
                 strXML = String.Empty
                 trans.toXML(mVoucherBatch, strXML)
-                trans.fromXML(ServiceInstance.VendorServices.SaveVoucherBatch(strXML), mVoucherBatch)
+                trans.fromXML(WIC.ServiceAgents.ServiceInstance.VendorServices.SaveVoucherBatch(strXML), mVoucherBatch)
                 trans = Nothing
             End If
         Catch ex As Exception
@@ -720,7 +720,7 @@ Public Class frmVRBatchDetails
         Try
             ' The batch is posted by ID. The save above has already stored the check date, number
             ' and amount that the checks above validated.
-            ServiceInstance.VendorServices.PostVoucherBatch(CInt(mVoucherBatchID))
+            WIC.ServiceAgents.ServiceInstance.VendorServices.PostVoucherBatch(CInt(mVoucherBatchID))
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
@@ -744,7 +744,7 @@ Public Class frmVRBatchDetails
         objPrintSettings.ShowPrintDialog()
         Try
 
-            strXML = ServiceInstance.VendorServices.GetVendorBillingStatementData(txtVendorId.Text, mVoucherBatchID)
+            strXML = WIC.ServiceAgents.ServiceInstance.VendorServices.GetVendorBillingStatementData(txtVendorId.Text, mVoucherBatchID)
             objtranslator.fromXML(strXML, lstVendorBillingStatementItems)
             If Not lstVendorBillingStatementItems Is Nothing AndAlso lstVendorBillingStatementItems.Count > 0 Then
                 ' Exactly four report parameters are filled, at indices 0 to 3.
@@ -862,7 +862,7 @@ Public Class frmVRBatchDetails
                 trans = New DRALENIA.BPDS.DataAccess.Translator()
                 strXML = String.Empty
                 trans.toXML(mVoucherBatch, strXML)
-                trans.fromXML(ServiceInstance.VendorServices.SaveVoucherBatch(strXML), mVoucherBatch)
+                trans.fromXML(WIC.ServiceAgents.ServiceInstance.VendorServices.SaveVoucherBatch(strXML), mVoucherBatch)
                 trans = Nothing
             End If
         Catch ex As Exception
@@ -878,7 +878,7 @@ Public Class frmVRBatchDetails
         'If the user clicked the yes button
         If objResult = MsgBoxResult.Yes Then
             Try
-                ServiceInstance.VendorServices.CloseVoucherBatch(CInt(mVoucherBatchID))
+                WIC.ServiceAgents.ServiceInstance.VendorServices.CloseVoucherBatch(CInt(mVoucherBatchID))
             Catch ex As Exception
                 HandleException(ex, Me.Text)
             Finally

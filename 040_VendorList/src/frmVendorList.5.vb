@@ -52,7 +52,7 @@ Partial Public Class frmVendorList
         Me.HelpProvider1.SetHelpNavigator(Me, HelpNavigator.TopicId)
         ' HelpNavigator.TopicId needs a topic ID. CType of the enum to String gives its numeric
         ' value as text, not the member name.
-        Me.HelpProvider1.SetHelpKeyword(Me, CType(Windows.Forms.HelpIntegration.MainTopicEnum.Vendor, String))
+        Me.HelpProvider1.SetHelpKeyword(Me, CType(HelpIntegration.MainTopicEnum.Vendor, String))
 
 
         ' set application icon
@@ -116,7 +116,7 @@ Partial Public Class frmVendorList
 
             ' check pending EBT items
             Dim EBTdt As DataTable
-            EBTdt = ServiceInstance.ParticipantServices.GetEBTPendingHouseHolds(True)
+            EBTdt = WIC.ServiceAgents.ServiceInstance.ParticipantServices.GetEBTPendingHouseHolds(True)
 
             ' A Nothing table or an empty one skips the whole pending-EBT pass, so no CheckProcess
             ' is created and no email is sent.
@@ -144,7 +144,7 @@ Partial Public Class frmVendorList
                                 ' Column 1 of the pending row identifies the item to resolve. The
                                 ' service result is converted to Integer and then read as an
                                 ' EBTIssuanceReturnCode.
-                                Dim Issuance As Integer = CType(ServiceInstance.ParticipantServices.ResolveEBTPending(CType(EBTdt.Rows(i).Item(1), String), mClinicID, mAgencyID), Integer)
+                                Dim Issuance As Integer = CType(WIC.ServiceAgents.ServiceInstance.ParticipantServices.ResolveEBTPending(CType(EBTdt.Rows(i).Item(1), String), mClinicID, mAgencyID), Integer)
                                 EbtReturn = CType(Issuance, Utilities.EBTIssuanceReturnCode)
                                 Select Case EbtReturn
                                     Case Utilities.EBTIssuanceReturnCode.Accepted, Utilities.EBTIssuanceReturnCode.Accepted_Day_Old
@@ -170,7 +170,7 @@ Partial Public Class frmVendorList
                                 ' Column 4 must convert to Integer, or the exception abandons the
                                 ' remaining rows and goes to the load handler. The returned XML is
                                 ' read into p.
-                                Dim xmlString As String = ServiceInstance.VendorServices.GetComplianceBuyParticipant(CType(EBTdt.Rows(i).Item(4), Integer))
+                                Dim xmlString As String = WIC.ServiceAgents.ServiceInstance.VendorServices.GetComplianceBuyParticipant(CType(EBTdt.Rows(i).Item(4), Integer))
                                 t.ReadXMLResponse(xmlString, p, "", "")
 
                                 'check void pending
@@ -193,7 +193,7 @@ Partial Public Class frmVendorList
                                     ' identity name recorded.
                                     Case Utilities.EBTIssuanceReturnCode.Failure_Bad_Data
                                         'Void Issuance
-                                        ServiceInstance.VendorServices.VoidComplianceBuy(p.Member.StateWicId, ApplicationManager.CurrentStaffMember.Identity.Name)
+                                        WIC.ServiceAgents.ServiceInstance.VendorServices.VoidComplianceBuy(p.Member.StateWicId, ApplicationManager.CurrentStaffMember.Identity.Name)
                                 End Select
                         End Select
                     End If
@@ -204,7 +204,7 @@ Partial Public Class frmVendorList
                 ' recorded. Rows with other results send nothing.
                 If errorSB.Length > 0 Then
                     'email errors
-                    ServiceInstance.VendorServices.EmailComplianceBuyDataErrors(errorSB.ToString)
+                    WIC.ServiceAgents.ServiceInstance.VendorServices.EmailComplianceBuyDataErrors(errorSB.ToString)
                 End If
 
                 EBTCheck = Nothing

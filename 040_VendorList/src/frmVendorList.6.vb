@@ -151,7 +151,7 @@ Partial Public Class frmVendorList
     Private Sub dgVendorList_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgVendorList.MouseUp
 
         'Create a Point to store the x and y coordinates
-        Dim mouseClickInfo As New Point(e.X, e.Y)
+        Dim mouseClickInfo As New System.Drawing.Point(e.X, e.Y)
         Try
             'HitTestInfo stores the specific info where the user
             'has clicked with the mouse inside the DataGrid control

@@ -143,7 +143,7 @@ Partial Public Class frmVendorList
                 lMinimumVendorIDLength = 0
 
                 'Get the minimum length of Vendor ID from the database. 
-                lMinimumVendorIDLength = ServiceInstance.VendorServices.GetMinimumVendorIDLength()
+                lMinimumVendorIDLength = WIC.ServiceAgents.ServiceInstance.VendorServices.GetMinimumVendorIDLength()
 
                 'If the minimum vendor ID length is less than the vendor ID length, remove the leading zeros
                 If (lMinimumVendorIDLength <> VendorIDLength And lMinimumVendorIDLength < VendorIDLength) Then
@@ -174,7 +174,7 @@ Partial Public Class frmVendorList
                     If String.IsNullOrEmpty(lVendorListItem.PhysicalCityName) Then
                         If String.IsNullOrEmpty((lVendorListItem.PhysicalCityCode)) Then
                             ' get the city name by calling vendor object 
-                            Dim lXMLString As String = ServiceInstance.VendorServices.GetVendorInfo(lVendorListItem.VendorId)
+                            Dim lXMLString As String = WIC.ServiceAgents.ServiceInstance.VendorServices.GetVendorInfo(lVendorListItem.VendorId)
                             Dim lVendorInfo As VendorInfo = Utilities.FromXMLToObject(lXMLString, GetType(VendorInfo))
 
                             lXMLString = Nothing
@@ -386,7 +386,7 @@ Partial Public Class frmVendorList
                 If lCurrentAccessLevel <> "None" Then
                     'call the Authentication Token Webservice
 
-                    lCommRequestURL = ServiceInstance.VendorServices.GetCommRequestURL("VOA")
+                    lCommRequestURL = WIC.ServiceAgents.ServiceInstance.VendorServices.GetCommRequestURL("VOA")
                     lUserName = ApplicationManager.CurrentStaffMember.Identity.Name.ToString
                     oCrypto = New DRALENIA.BPDS.Security.CryptographicProvider()
                     lWinUserIDKey = ""
@@ -434,7 +434,7 @@ Partial Public Class frmVendorList
     Private Sub ShowApplicantInfomationDialog()
         Try
             'call the Authentication Token Webservice
-            Dim lCommRequestURL As String = ServiceInstance.VendorServices.GetCommRequestURL("VOA")
+            Dim lCommRequestURL As String = WIC.ServiceAgents.ServiceInstance.VendorServices.GetCommRequestURL("VOA")
 
             Dim lUserName As String = ApplicationManager.CurrentStaffMember.Identity.Name.ToString
             Dim oCrypto As DRALENIA.BPDS.Security.CryptographicProvider = New DRALENIA.BPDS.Security.CryptographicProvider()

@@ -343,6 +343,21 @@ Public Class LocalReferenceData
         StateProgramsLocal = StateProgram
         RiskFactorReferencesLocal = RiskfactorReference
         LocationsLocal = Location
+        AppointmentResources = AppointmentResource
+        ClassTypes = ClassType
+        FoodInstrumentTypeWicStatuses = FoodInstrumentTypeWicStatus
+        StateProfileDetail = StateProfile
+        Foodnames = FoodDistributionItem
+        RiskFactorCode = RiskfactorReference
+        RiskFactorReferenceTable = RiskfactorReference
+        Clinic = ServiceSite
+        Clinics = ServiceSite
+        ServiceSitesTable = ServiceSite
+        Food_Item = FoodItem
+        ParticipantCategory = WicStatus
+        DocumentImageTypes = DocumentImageType
+        HivManagerRaceEthnicity = RaceEthnicity
+        ReferenceDictionaryItemTable = ReferenceDictionary
     End Enum
 
     Private mDataPath As String

@@ -14,7 +14,7 @@ Public Class MemberImageItems : Inherits BusinessObjectCollection
     ''' DirectCast throws InvalidCastException for an element that is not a MemberImageItem.
     ''' Base-class references reach the untyped Item instead.
     ''' </summary>
-    Public Shadows Property Item(ByVal index As Integer) As WIC.Participant.MemberImageItem
+    Default Public Shadows Property Item(ByVal index As Integer) As WIC.Participant.MemberImageItem
         Get
             Return DirectCast(MyBase.Item(index), WIC.Participant.MemberImageItem)
         End Get

@@ -100,6 +100,9 @@ Public Enum HouseholdLockEnum As Integer
     NoOneHasLock = NotLocked
     CurrentUserHasLock = Locked
     BenefitsIssued = IssuedToday
+    HhUnlocked = NotLocked
+    HhLocked = Locked
+    ChecksIssued = IssuedToday
 End Enum
 
 #End Region
@@ -117,6 +120,7 @@ Public Enum ChangeHouseholdIdTypeEnum
     RemoveBenefits = csRemoveBenefits
     RemoveCards = csRemoveCards
     ReviewNewHouseholdDemographics = csReviewNewHH
+    DayRolled = 5   ' no step of its own: SetStatus changes nothing for it
 End Enum
 
 #End Region

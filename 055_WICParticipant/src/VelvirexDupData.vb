@@ -8,7 +8,7 @@ Public Class VelvirexDupData
     ''' These are the result codes of the duplicate check. SDUPresult stores them as plain
     ''' Integer, so these numeric values must not be renumbered.
     ''' </summary>
-    Public Enum VelvirexSdupResult
+    Public Enum DupUnDupResult
         Dup1 = 0
         Dup2 = 1
         Undup1 = 2
@@ -16,6 +16,12 @@ Public Class VelvirexDupData
         ErrorOccurred = 4
         NotOnline = 5
         NoSdupStatus = 6
+        NewPDup = Dup1
+        PDupInCommonArea = Dup2
+        NewPUnDup = Undup1
+        PUnDupInCommonArea = Undup2
+        NotAvailable = NotOnline
+        NoChange = NoSdupStatus
     End Enum
 
 #Region "Member Variables"
@@ -25,7 +31,7 @@ Public Class VelvirexDupData
     ''' This is held as Integer rather than the enum. InitObject sets it to 4, which is
     ''' ErrorOccurred, so a result stays ErrorOccurred until a check writes one.
     ''' </summary>
-    Private mSDUPresult As Integer  'VelvirexSdupResult.ErrorOccurred
+    Private mSDUPresult As Integer  'DupUnDupResult.ErrorOccurred
     Private mIsDuplicate As Boolean = False
 
     Private mIsDcnInSpirit As Boolean = False
@@ -172,7 +178,7 @@ Public Class VelvirexDupData
         Me.mIsDcnInSpirit = False
         Me.mHighDCN = ""
         Me.mLowDCN = ""
-        ' 4 is VelvirexSdupResult.ErrorOccurred, and this value must stay in step with the
+        ' 4 is DupUnDupResult.ErrorOccurred, and this value must stay in step with the
         ' enum.
         Me.mSDUPresult = 4
     End Sub

@@ -110,6 +110,7 @@ Public Enum FollowupActivitiesTypeEnum
     IMPLT_NonVisitActivity = -15
     GeneralFollowup = LetterSent
     Blank = LetterSent
+    ScheduledTraining = LetterSent
 End Enum
 ''' <summary>
 ''' With no explicit values, members take 0 to 3 in declaration order, so reordering changes their
@@ -279,4 +280,8 @@ Public Enum VendorLetterTypeEnum
     OtherLetterMayOrMayNotRequireRowSelection = vltMailingLabels
     CustomLetter = vltCustomMailMergeTemplate
     CustomMailMerge = vltCustomMailMergeTemplate
+    AppointmentLetterToCenter = vltAnnualTraining
+    AnnualTrainingInvitation = vltNewVendorTraining
+    AppointmentLetterToVendor = vltInteractiveTraining
+    SpecialTrainingInvitation = vltSpecialTraining
 End Enum

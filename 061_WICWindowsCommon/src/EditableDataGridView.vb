@@ -1419,7 +1419,7 @@ Public Class EditableDataGridView
     ''' Does nothing unless a cell is being edited. A combo editor commits its highlighted item
     ''' through CommitCurrentIndex instead of EndEdit; any other editor ends the edit.
     ''' </summary>
-    Public Sub CommitEdit()
+    Public Overloads Sub CommitEdit()
         If Me.CurrentCell IsNot Nothing AndAlso Me.EditingControl IsNot Nothing Then
 
             Select Case True

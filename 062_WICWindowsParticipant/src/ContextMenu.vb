@@ -34,6 +34,8 @@ Public Class ContextMenu
         mtSystemTools
         Outputs = mtSystemOutputs
         Tools = mtSystemTools
+        SystemOutputs = mtSystemOutputs
+        SystemTools = mtSystemTools
     End Enum
 #End Region
 

@@ -10,6 +10,7 @@ Public Enum ApplicationMode
     amCentralAdministrativeSite
     amStateOffice
     Normal = amClinic
+    GeneralClinic = amClinic
 End Enum
 
 Public Interface IParticipantControl

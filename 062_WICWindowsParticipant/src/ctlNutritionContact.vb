@@ -1277,6 +1277,7 @@ Public Class ctlNutritionContact
     Public Enum InvokedFromDialogEnum
         etMaterialContact = 0
         etNothing
+        Folder = etNothing
     End Enum
 
 #End Region

@@ -21,6 +21,7 @@ Public Class ctlParticipantControlBase
         Inquiry = ParticipantFolder
         Certification = CertGuidedScript
         Edit = ParticipantFolder
+        Display = ParticipantFolder
     End Enum
 
 #End Region

@@ -60,6 +60,8 @@ Public Class frmEducationContact
         Secondary = 2
         Certification = Primary
         MidCert = Secondary
+        MaterialsForWIC = Secondary
+        Nutrition = Secondary
     End Enum
 
 #End Region

@@ -301,6 +301,8 @@ Public Class frmComplianceBuySubManagement
   Public Enum SubManagementMode
     Participants
     Investigators
+    Investigator = Participants
+    BuyType = Investigators
   End Enum
 
 #End Region

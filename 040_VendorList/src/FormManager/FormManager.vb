@@ -44,7 +44,7 @@ Public Class FormManager
 	Public Sub LaunchBaseForm()
 
 		Try
-			Dim NewForm As New frmBaseForm()
+			Dim NewForm As New BaseForm()
 
 
             NewForm.Show()

@@ -51,5 +51,8 @@ Namespace Settings
         ptLaserPrinter = Document
         [Default] = Report
         DocumentPrinter = Document
+        Main = Report
+        Primary = Report
+        LaserDuplex = Document
     End Enum
 End Namespace

@@ -32,6 +32,9 @@ Public Class AddressLabelSettings
         bplt1_1_3rdOnePerPage = Avery5163
         Type5160 = Avery5160
         Type5163 = Avery5163
+        lteImageWriterLabel = Avery4013
+        lte5160Label = Avery5160
+        lte5163Label = Avery5163
     End Enum
 
     'Returns the maximum label count per sheet for a label type 

@@ -76,6 +76,16 @@ Public Enum CallingModuleTypeEnum
     ScheduleMaintenance = cmtClinic
     CertificationGuidedScript = cmtClinic
     CapPlan = cmtClinic
+    CalendarAdministration = cmtClinic
+    Education = cmtClinic
+    ClearResourceSchedules = cmtClinic
+    MasterCalendar = cmtClinic
+    Calendar = cmtClinic
+    CalendarForm = cmtClinic
+    CalendarResources = cmtClinic
+    ResourceSchedule = cmtClinic
+    Clinic = cmtClinic
+    Schedules = cmtClinic
 End Enum
 
 <Serializable()> _
@@ -150,6 +160,7 @@ Public Enum SQLDBTypeEnum
     [Integer] = ftInteger
     Int = ftInteger
     vbint = ftInteger
+    Numeric = ftDouble
 End Enum
 
 Public Enum StateOfficeReportEnum
@@ -224,6 +235,8 @@ Public Enum StateOfficeReportEnum
     TotalByAgency = Agency
     byAll = All
     AllReport = All
+    SERVICE_SITE = Clinic
+    ALL_AGENCIES = All
 End Enum
 
 ''' <summary>

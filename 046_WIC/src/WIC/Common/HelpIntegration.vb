@@ -10,6 +10,11 @@ Public Class HelpIntegration
 
 #Region " Enums "
 
+    ''' <summary>Help topic ids of the main windows.</summary>
+    Public Enum MainTopicEnum
+        Vendor = 10000
+    End Enum
+
     ''' <summary>
     ''' One value per tool. Some tools ship under two executable names that share one value, such as
     ''' the folder and list forms of the participant and vendor tools.
@@ -119,6 +124,47 @@ Public Class HelpIntegration
         POS = VendorList
         FC = VendorList
         Certification = ParticipantList
+        AlvadexClinicalHelp = ParticipantList
+        AppExe = ParticipantList
+        BPDESKTOP = ParticipantList
+        BpdsDb = ParticipantList
+        C4YWIC32 = ParticipantList
+        CAS = ParticipantList
+        CASApp = ParticipantList
+        CBMS = ParticipantList
+        CMH = ParticipantList
+        Calendar = ParticipantList
+        ClientCare = ParticipantList
+        Cws = ParticipantList
+        HhsCalendar = ParticipantList
+        MasterCalendar = ParticipantList
+        Masters = ParticipantList
+        TabletPC = ParticipantList
+        WIC_CAS_Admin = ParticipantList
+        WicUI = ParticipantList
+        WinVendor = VendorList
+        WICBPDS = VendorList
+        CO = VendorList
+        FoodInstrument = VendorList
+        FoodInstruments = VendorList
+        HOUR = FinancialManagement
+        FinMgt_GUI = FinancialManagement
+        FinMgt = FinancialManagement
+        BPDS_WINDOWS_MANAGER = FinancialManagement
+        App = FinancialManagement
+        FinancialManagementSystem = FinancialManagement
+        WICArchitect = FinancialManagement
+        WICSystem = FinancialManagement
+        InformationDesk = FinancialManagement
+        WICApp = FinancialManagement
+        fmAdmin = FinancialManagement
+        WICFinancialManagement = FinancialManagement
+        WICOF = FinancialManagement
+        FinanceMgtModule = FinancialManagement
+        FinancialProcessing = FinancialManagement
+        WICNet = ParticipantList
+        Diagnostics = ParticipantList
+        NonWicWomanList = WicOutreachLoanerProgram
     End Enum
 
     ''' <summary>
@@ -231,6 +277,35 @@ Public Class HelpIntegration
         CertificationGuidedService = Clinic
         CertificationMiscellaneous = CAS
         VendorSetup = State
+        AllReleases = Clinic
+        BrowserNoNav = Clinic
+        Calendar = Clinic
+        Client = Clinic
+        Core = Clinic
+        EXE = Clinic
+        Mainui = Clinic
+        Modal = Clinic
+        Web = Clinic
+        Win32 = Clinic
+        WindowsClient_Regular = Clinic
+        WindowsHelp = Any
+        Workstation = Any
+        Standard = Any
+        Unknown = Any
+        StandardExecution = Any
+        Internal = Any
+        Focus = Any
+        Tabbed = Any
+        Browser = Any
+        Shell = Any
+        Unspecified = Any
+        Consug = Clinic
+        Community = CAS
+        MigrantElearning = State
+        Developer = State
+        WICFolder = Clinic
+        MIMETOClinicFolder = Clinic
+        InventoryReceipt = Clinic
     End Enum
 
 #End Region

@@ -325,6 +325,10 @@ Namespace WIC.Common
         ''' <summary>Message numbers.</summary>
         Public Enum ResourceMessageEnum
             ValueRequired = 10032
+            DateRequired = 10032
+            SelectionRequired = 10041
+            DateOutBoundOfPeriodYear = 10395
+            InputDebitCreditAmount = 10397
         End Enum
 
         ''' <summary>Message numbers of the complaint date checks.</summary>

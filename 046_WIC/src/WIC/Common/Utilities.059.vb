@@ -24,6 +24,10 @@ Namespace WIC.Common
         Public Enum VendorGeographicAreaMode As Integer
             ZipCounty = 0
             Custom = 1
+            Standard = ZipCounty
+            Area = Custom
+            ByVendorAreas = Custom
+            ByCustomAreas = ZipCounty
         End Enum
 
         ''' <summary>

@@ -114,6 +114,21 @@ Namespace WIC.Common
             MiscellaneousService = CAS
             VendorApp = State
             SRO = State
+            V1 = Clinic
+            V2 = CAS
+            MigrantElearning = State
+            WebLink = CAS
+            InfantCard = State
+            OnLineMode = Online
+            [ReadOnly] = ReadOnlyParticipantFolder
+            MidCertification = 51
+            Reassessment = 52
+            MIMETOClinic = 53
+            InventRec = 54
+            Unlaunchable = 55
+            Offline = 56
+            OffSiteStandAlone = 57
+            HouseholdProxyAtLocalAgency = 58
         End Enum
 
         Public Enum LocalDBConnectionStatus

@@ -28,6 +28,8 @@ Namespace WIC.Inventory
         WomanBreastPumpIssuance = itParticipant
         NonWicIssuance = itNonWicWoman
         NOWIC = itBFCounselor
+        Issue = itParticipant
+        NonWicWoman = itNonWicWoman
     End Enum
 
 End Namespace

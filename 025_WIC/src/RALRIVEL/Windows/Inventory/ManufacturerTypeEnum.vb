@@ -34,5 +34,9 @@ Namespace WIC.Windows.Inventory
         ''' </summary>
         mtLocationList
 
+        Manufacturer = mtManufacturerList
+        Brand = mtManufacturerBrandList
+        [Type] = mtManufacturerBrandTypeList
+        Product = mtProductList
     End Enum
 End Namespace

@@ -54,5 +54,9 @@ Public Enum FormModeTypeEnum
     Save = fmtEdit
     Admin = fmtEdit
     Normal = fmtEdit
+    PRINT = fmtView
+    DeleteOnly = fmtView
+    ReadWrite = fmtAdd
+    [New] = fmtAdd
 End Enum
 End Namespace

@@ -40,5 +40,12 @@ Public Enum SelectionMode
     Row = SingleSelect
     Block = MultiSelect
     [Default] = SingleSelect
+    Navigate = NoSelect
+    CELL_SELECT_NO_INPUT = SingleSelect
+    CellSelect = SingleSelect
+    Read = NoSelect
+    MultiSimple = MultiSelect
+    ExtendedMultiSelect = MultiSelect
+    One = SingleSelect
 End Enum
 End Namespace
