@@ -445,7 +445,7 @@ Partial Public Class ctlDemographics
 
             'TradeName must be entered
             If Me.txtVendorName.Text.Trim = "" AndAlso oVendorFieldParameterManager.IsFieldRequired("Business Information", "RequireTradeName") Then
-                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10032).Replace("{Control Label}", Me.lblVendorId.Text), "", CType(Me.txtVendorName.Tag, String))
+                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10032).Replace("{Control Label}", Me.lblVendorId.Text), "", CType(Me.txtVendorName.Tag, String))
                 Me.txtVendorName.Focus()
             End If
 
@@ -456,11 +456,11 @@ Partial Public Class ctlDemographics
                 ' TelephoneLength-1 characters) is always an error. An empty number is an
                 ' error only when the field parameter requires it, and anything
                 ' TelephoneLength or longer passes.
-                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10202).Replace("{control label}", Me.umeTelephoneNumber.Tag), "", CType(Me.umeTelephoneNumber.Tag, String))
+                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10202).Replace("{control label}", Me.umeTelephoneNumber.Tag), "", CType(Me.umeTelephoneNumber.Tag, String))
                 Me.umeTelephoneNumber.Focus()
             ElseIf Me.umeTelephoneNumber.GetText(MaskMode.Raw).Trim.Replace("-", "").Trim.Length = 0 Then
                 If oVendorFieldParameterManager.IsFieldRequired("Business Information", "RequireVendorTelephone") Then
-                    mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10024).Replace("{Control Label}", CStr(Me.umeTelephoneNumber.Tag)), "", CType(Me.umeTelephoneNumber.Tag, String))
+                    mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10024).Replace("{Control Label}", CStr(Me.umeTelephoneNumber.Tag)), "", CType(Me.umeTelephoneNumber.Tag, String))
                     Me.umeTelephoneNumber.Focus()
                 End If
             End If
@@ -468,12 +468,12 @@ Partial Public Class ctlDemographics
             ' Same rule as the telephone number: partly filled is always an error, and blank
             ' only when required.
             If Me.umeFaxNumber.GetText(MaskMode.Raw).Trim.Replace("-", "").Trim.Length < TelephoneLength And Me.umeFaxNumber.GetText(MaskMode.Raw).Trim.Replace("-", "").Trim.Length > 0 Then
-                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10202).Replace("{control label}", Me.umeFaxNumber.Tag), "", CType(Me.umeFaxNumber.Tag, String))
+                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10202).Replace("{control label}", Me.umeFaxNumber.Tag), "", CType(Me.umeFaxNumber.Tag, String))
                 Me.umeFaxNumber.Focus()
 
             ElseIf Me.umeFaxNumber.GetText(MaskMode.Raw).Trim.Replace("-", "").Trim.Length = 0 Then
                 If oVendorFieldParameterManager.IsFieldRequired("Business Information", "RequireVendorFax") Then
-                    mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10024).Replace("{Control Label}", CStr(Me.umeFaxNumber.Tag)), "", CType(Me.umeFaxNumber.Tag, String))
+                    mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10024).Replace("{Control Label}", CStr(Me.umeFaxNumber.Tag)), "", CType(Me.umeFaxNumber.Tag, String))
                     Me.umeFaxNumber.Focus()
                 End If
             End If
@@ -488,7 +488,7 @@ Partial Public Class ctlDemographics
                     Exit Sub
                 End If
             ElseIf (Me.txtEmailAddress.Text.Trim.Length = 0 AndAlso oVendorFieldParameterManager.IsFieldRequired("Business Information", "RequireVendorEmail")) Then
-                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10024).Replace("{Control Label}", CStr(Me.lblEmailAddress.Text)), "", CType(Me.txtEmailAddress.Tag, String))
+                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10024).Replace("{Control Label}", CStr(Me.lblEmailAddress.Text)), "", CType(Me.txtEmailAddress.Tag, String))
                 Me.txtEmailAddress.Focus()
             End If
 
@@ -551,15 +551,15 @@ Partial Public Class ctlDemographics
 
             ' Grocer Wholesaler 
             If Me.cboGroceryWholesaler.Text = String.Empty AndAlso oVendorFieldParameterManager.IsFieldRequired("Wholesaler Information", "RequireGroceryWholesaler") Then
-                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.grpPrimaryGroceryWholesaler.Text)), "", CType(Me.cboGroceryWholesaler.Tag, String))
+                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.grpPrimaryGroceryWholesaler.Text)), "", CType(Me.cboGroceryWholesaler.Tag, String))
             End If
             'Milk Wholesaler
             If Me.cboMilkWholesaler.Text = String.Empty AndAlso oVendorFieldParameterManager.IsFieldRequired("Wholesaler Information", "RequireMilkWholesaler") Then
-                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.grpMilkWholesaler.Text)), "", CType(Me.cboMilkWholesaler.Tag, String))
+                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.grpMilkWholesaler.Text)), "", CType(Me.cboMilkWholesaler.Tag, String))
             End If
             'Pharmacy Wholesaler
             If Me.cboPharmacyWholesaler.Text = String.Empty AndAlso oVendorFieldParameterManager.IsFieldRequired("Wholesaler Information", "RequirePharmacyWholesaler") Then
-                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.grpPharmacyWholesaler.Text)), "", CType(Me.cboPharmacyWholesaler.Tag, String))
+                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.grpPharmacyWholesaler.Text)), "", CType(Me.cboPharmacyWholesaler.Tag, String))
             End If
             'Formula Wholesaler - Make it required per client option
             If Me.cboFormulaWholesaler.Text = String.Empty OrElse Me.cboFormulaWholesaler.SelectedValue = 0 OrElse Me.cboFormulaWholesaler.SelectedIndex = -1 Then
@@ -567,23 +567,23 @@ Partial Public Class ctlDemographics
                 ' selected value of 0. It is an error only when the field parameter requires
                 ' it.
                 If oVendorFieldParameterManager.IsFieldRequired("Wholesaler Information", "RequireFormulaWholesaler") Then
-                    mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.grpFormulaWholesaler.Text)), "", CType(Me.cboFormulaWholesaler.Tag, String))
+                    mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.grpFormulaWholesaler.Text)), "", CType(Me.cboFormulaWholesaler.Tag, String))
                 End If
             End If
             'Peer Group - PeerGroup has to be selected only if it is enabled- otherwise it gives an error
             If (Me.cboPeerGroup.Enabled And (Me.cboPeerGroup.SelectedIndex = -1 Or Me.cboPeerGroup.SelectedValue = 0)) AndAlso oVendorFieldParameterManager.IsFieldRequired("Peer Group Assignment", "RequirePeerGroup") Then
                 ' Peer group is checked only while its combo is enabled, and a value of 0
                 ' counts as no selection.
-                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.lblPeerGroup.Text)), "", CType(Me.cboPeerGroup.Tag, String))
+                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.lblPeerGroup.Text)), "", CType(Me.cboPeerGroup.Tag, String))
             End If
 
             'Primary Agency 
             If Me.cboPrimaryAgency.Visible And Me.cboPrimaryAgency.Enabled = False Then
-                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.lblPrimaryAgency.Text)), "", CType(Me.cboPrimaryAgency.Tag, String))
+                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.lblPrimaryAgency.Text)), "", CType(Me.cboPrimaryAgency.Tag, String))
             End If
             'Validation added for Vendor Direction Enhancement-16230
             If Me.txtDirections.Text.Trim.Length = 0 AndAlso oVendorFieldParameterManager.IsFieldRequired("Business Information", "RequireDirections") Then
-                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(DRALENIA.BPDS.ResourceManager.MessageKeysEnum.EB_10024).Replace("{Control Label}", CStr(Me.lblDirectionsToTheStore.Text)), "", CType(Me.txtDirections.Tag, String))
+                mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10024).Replace("{Control Label}", CStr(Me.lblDirectionsToTheStore.Text)), "", CType(Me.txtDirections.Tag, String))
                 Me.txtDirections.Focus()
             End If
 

@@ -52,7 +52,7 @@ Partial Public Class ctlDemographics
     Private Sub btnPrintProfile_Click(ByVal sender As Object, ByVal e As EventArgs) _
         Handles btnPrintProfile.Click
 
-        Dim setup As New frmReportDialogBaseDateRange
+        Dim setup As New WIC.Windows.Participant.frmReportDialogBaseDateRange
         Dim reportparameter As New ReportParameter
         Dim reportparameters As ReportParameter()
         Dim toPrint As New VendorProfileListItem
@@ -67,13 +67,13 @@ Partial Public Class ctlDemographics
             setup.HelpNameSpace = "..\help\Vendor.chm"
             setup.HelpProvider = "Vendor\Generate_Vendor_Profile_Report_SCREEN.htm"
 
-            If setup.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If setup.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Dim vendorTranslator As Translator = New Translator
                 Dim serviceXML As String
 
                 'Additional Scrutiny for Waiver Agencies 11/06/2008 -Begin
                 serviceXML =
-                    ServiceInstance.VendorServices.GetVendorProfile(mVendorInfo.Vendor.VendorId,
+                    ServiceAgents.ServiceInstance.VendorServices.GetVendorProfile(mVendorInfo.Vendor.VendorId,
                                                                     setup.StartDate, setup.EndDate)
 
                 ' If serviceXML is blank there is no need to call fromXML since it would ruin the existing object
@@ -102,7 +102,7 @@ Partial Public Class ctlDemographics
                     ' The printed user name comes from the profile of the signed-in staff member,
                     ' looked up by their Windows identity name.
                     vendorTranslator.fromXML(
-                        ServiceInstance.SystemServices.GetUserProfile(
+                        ServiceAgents.ServiceInstance.SystemServices.GetUserProfile(
                             CType(ApplicationManager.CurrentStaffMember, IPrincipal).Identity.Name),
                         CType(staffuser, DRALENIA.BPDS.BusinessObject))
 
@@ -453,7 +453,7 @@ Partial Public Class ctlDemographics
                                 mVendorInfo.Vendor.AddressesAndContacts =
                                     CType(
                                         FromXMLToObject(
-                                            ServiceInstance.SystemServices.SaveAddressesAndContacts(
+                                            ServiceAgents.ServiceInstance.SystemServices.SaveAddressesAndContacts(
                                                 FromObjectToXML(mVendorInfo.Vendor.AddressesAndContacts)),
                                             mVendorInfo.Vendor.AddressesAndContacts.GetType),
                                         dsAddressesAndContacts)

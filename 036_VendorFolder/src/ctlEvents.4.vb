@@ -83,7 +83,7 @@ Partial Public Class ctlEvents
         HelpProvider1.SetHelpNavigator(Me, HelpNavigator.TopicId)
         HelpProvider1.SetHelpKeyword(Me, CType(MajorFunctionTypeEnum.VendorManagement, String))
         ' The user ID is trimmed before it is handed to the tree.
-        Me.tvEventLog.CurrentUserId = CurrentStaffMember.UserId.Trim()
+        Me.tvEventLog.CurrentUserId = CurrentStaffMember.Identity.Name.Trim()
 
         ' Load the Event and Activity Tree
         mVendorTreeLoader = New WIC.Windows.Vendor.VendorTreeLoader(tvEventLog, cboContractDateRange, mVendorInfo.Vendor.VendorId, mVendorInfo.VendorEvents)

@@ -28,7 +28,7 @@ Partial Public Class ctlEvents
             Case Constants.OccurrenceType.Application
 
                 Dim CRUrl As String
-                CRUrl = ServiceInstance.VendorServices().GetCommRequestURL("VOA")
+                CRUrl = ServiceAgents.ServiceInstance.VendorServices().GetCommRequestURL("VOA")
                 Dim userId As String
                 userId = CType(ApplicationManager.CurrentStaffMember, IPrincipal).Identity.Name.ToString
                 Dim crypto As New DRALENIA.BPDS.Security.CryptographicProvider
@@ -79,7 +79,7 @@ Partial Public Class ctlEvents
                 End If
                 ' TK #3551 Make sure the event exists/has been created before doing a comm request
                 If mVendorInfo.Vendor.VendorId.Substring(0, 1) <> "P" Then
-                    If Not ServiceInstance.VendorServices().HasAppVendorRecord(mVendorInfo.Vendor.VendorId, faid) Then
+                    If Not ServiceAgents.ServiceInstance.VendorServices().HasAppVendorRecord(mVendorInfo.Vendor.VendorId, faid) Then
                         MsgBox(String.Format(UnavailableHistory, "event"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Event Log")
                         Exit Sub
                     End If
@@ -141,7 +141,7 @@ Partial Public Class ctlEvents
                             tempCBTranslator.toXML(EorF, tempCBFollowUpXML)
 
                             ' Return an object to get the updated ID.
-                            Dim tempCBFollowUpSaveXML As String = ServiceInstance.VendorServices().SaveComplianceBuyFollowupNode(EorF.StartDate, EorF.ParentID, EorF.ParentIsAnEvent, tempCBFollowUpXML)
+                            Dim tempCBFollowUpSaveXML As String = ServiceAgents.ServiceInstance.VendorServices().SaveComplianceBuyFollowupNode(EorF.StartDate, EorF.ParentID, EorF.ParentIsAnEvent, tempCBFollowUpXML)
                             ' Reads the service's reply back into tempCBFollowUp so the object put
                             ' in the tree carries the ID the server assigned.
                             tempCBTranslator.fromXML(tempCBFollowUpSaveXML, tempCBFollowUp)
@@ -160,7 +160,7 @@ Partial Public Class ctlEvents
                             Dim tempEventXml As String = String.Empty
                             Dim tempEventTranslator As New DRALENIA.BPDS.DataAccess.Translator
                             tempEventTranslator.toXML(CBevetn, tempEventXml)
-                            Dim newEvenetXml As String = ServiceInstance.VendorServices().SaveEvent(tempEventXml)
+                            Dim newEvenetXml As String = ServiceAgents.ServiceInstance.VendorServices().SaveEvent(tempEventXml)
                             tempEventTranslator.fromXML(newEvenetXml, newEvent)
 
 
@@ -182,7 +182,7 @@ Partial Public Class ctlEvents
                         For Each FI In EorF.FollowupActivities
                             If FI.Type = OccurrenceType.ReturnChecks Then
 
-                                rfi_ID = ServiceInstance.VendorServices().GetReturnedFIByComplianceBuyReturnedId(FI.FollowUpActivityId)
+                                rfi_ID = ServiceAgents.ServiceInstance.VendorServices().GetReturnedFIByComplianceBuyReturnedId(FI.FollowUpActivityId)
 
                             End If
                         Next
@@ -235,7 +235,7 @@ Partial Public Class ctlEvents
 
             Case Constants.OccurrenceType.Contract
                 Dim CRUrl As String
-                CRUrl = ServiceInstance.VendorServices().GetCommRequestURL("VOA")
+                CRUrl = ServiceAgents.ServiceInstance.VendorServices().GetCommRequestURL("VOA")
                 Dim userId As String
                 userId = CType(ApplicationManager.CurrentStaffMember, IPrincipal).Identity.Name.ToString
                 Dim crypto As New DRALENIA.BPDS.Security.CryptographicProvider
@@ -257,7 +257,7 @@ Partial Public Class ctlEvents
                     faid = EorF.OccurenceID
                     ' TK #3551 Make sure the event exists/has been created before doing a comm request
                     If mVendorInfo.Vendor.VendorId.Substring(0, 1) <> "P" Then
-                        If Not ServiceInstance.VendorServices().HasAppVendorRecord(mVendorInfo.Vendor.VendorId, faid) Then
+                        If Not ServiceAgents.ServiceInstance.VendorServices().HasAppVendorRecord(mVendorInfo.Vendor.VendorId, faid) Then
                             MsgBox(String.Format(UnavailableHistory, "activity"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Event Log")
                             Exit Sub
                         End If
@@ -303,7 +303,7 @@ Partial Public Class ctlEvents
                 End If
 
                 Dim CRUrl As String
-                CRUrl = ServiceInstance.VendorServices().GetCommRequestURL("VOA")
+                CRUrl = ServiceAgents.ServiceInstance.VendorServices().GetCommRequestURL("VOA")
                 Dim userId As String
                 userId = CType(ApplicationManager.CurrentStaffMember, IPrincipal).Identity.Name.ToString
                 Dim crypto As New DRALENIA.BPDS.Security.CryptographicProvider
@@ -326,7 +326,7 @@ Partial Public Class ctlEvents
                     ' TK #3551 Make sure the event exists/has been created before doing a comm request
                     If faid.Length > 0 Then
                         If mVendorInfo.Vendor.VendorId.Substring(0, 1) <> "P" Then
-                            If Not ServiceInstance.VendorServices().HasAppVendorRecord(mVendorInfo.Vendor.VendorId, faid) Then
+                            If Not ServiceAgents.ServiceInstance.VendorServices().HasAppVendorRecord(mVendorInfo.Vendor.VendorId, faid) Then
                                 MsgBox(String.Format(UnavailableHistory, "event"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Event Log")
                                 Exit Sub
                             End If
@@ -596,7 +596,7 @@ Partial Public Class ctlEvents
                     End If
 
                     Dim ContCRUrl2 As String = String.Empty
-                    ContCRUrl2 = ServiceInstance.VendorServices().GetCommRequestURL("VOA")
+                    ContCRUrl2 = ServiceAgents.ServiceInstance.VendorServices().GetCommRequestURL("VOA")
                     Dim userId As String = CType(ApplicationManager.CurrentStaffMember, IPrincipal).Identity.Name.ToString
                     Dim crypto As New DRALENIA.BPDS.Security.CryptographicProvider
                     Dim pwd As String = ""
@@ -617,7 +617,7 @@ Partial Public Class ctlEvents
                         If Not mVendorInfo.Vendor.VendorId.Substring(0, 1) = "P" Then
                             ' In View mode the saved contract must be reachable before the page
                             ' opens. "P" vendors skip this check.
-                            If Not ServiceInstance.VendorServices().HasAppVendorRecord(mVendorInfo.Vendor.VendorId, EorF.OccurenceID) Then
+                            If Not ServiceAgents.ServiceInstance.VendorServices().HasAppVendorRecord(mVendorInfo.Vendor.VendorId, EorF.OccurenceID) Then
                                 MsgBox(String.Format(UnavailableHistory, "activity"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Event Log")
                                 Exit Sub
                             End If

@@ -121,7 +121,7 @@ Partial Public Class ctlEvents
             ' The event goes to the service as XML. The returned XML is read into a new event, and
             ' that copy is what the letter and the tree use.
             tr.toXML(VE, sxml)
-            sEventReturned = ServiceInstance.VendorServices.SaveEvent(sxml)
+            sEventReturned = ServiceAgents.ServiceInstance.VendorServices.SaveEvent(sxml)
             tr.fromXML(sEventReturned, oVEconv)
             StoreTypeID = CType(mVendorInfo.Vendor.StoreTypeId, String)
 
@@ -362,7 +362,7 @@ Partial Public Class ctlEvents
 
                     'Change to specific recipient#SCR22066
                     Dim oSPevent As VendorEvent = New VendorEvent
-                    Dim sEventReturned As String = ServiceInstance.VendorServices.SaveSpecialTraining(sxml, VE.StartDate, VE.Description)
+                    Dim sEventReturned As String = ServiceAgents.ServiceInstance.VendorServices.SaveSpecialTraining(sxml, VE.StartDate, VE.Description)
                     oTranslator.fromXML(sEventReturned, oSPevent)
 
                     ' The event returned by the save replaces VE, so the letter and the tree use
@@ -383,7 +383,7 @@ Partial Public Class ctlEvents
             Else
                 'FTB 1069-get data from breeze
                 Dim objserItrn As SpecialTrainingItem = New SpecialTrainingItem
-                Dim sEventReturned As String = ServiceInstance.VendorServices.GetSpecialTraining(VE.EventId)
+                Dim sEventReturned As String = ServiceAgents.ServiceInstance.VendorServices.GetSpecialTraining(VE.EventId)
                 ' If the service returns Nothing, no dialog is shown and nothing changes.
                 If sEventReturned IsNot Nothing Then
                     oTranslator.fromXML(sEventReturned, objserItrn)

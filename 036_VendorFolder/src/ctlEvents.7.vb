@@ -584,7 +584,7 @@ Partial Public Class ctlEvents
                         mVendorInfo.VendorNotes = Nothing
 
                         ' Save the updated contract start date
-                        Dim vendorInfoXML As String = ServiceInstance.VendorServices().SaveVendorInfo(xmlStr)
+                        Dim vendorInfoXML As String = ServiceAgents.ServiceInstance.VendorServices().SaveVendorInfo(xmlStr)
                         ' Transform the XML into a VendorInfo object
                         mVendorInfo = CType(WIC.Common.Utilities.FromXMLToObject(vendorInfoXML, mVendorInfo.GetType), VendorInfo)
                         ' Assumes the control sits three levels below a frmVendorFolder, since

@@ -19,7 +19,7 @@ Imports DRALENIA.BPDS.DataAccess
 #End Region
 
 Partial Public Class ctlEvents
-    Inherits RALRIVEL.Windows.Vendor.ctlTabBase
+    Inherits WIC.Windows.Vendor.ctlTabBase
 
 
 #Region "Class constants"
@@ -152,13 +152,13 @@ Partial Public Class ctlEvents
     ''' </summary>
     Private Sub IsFollowupActivitiesExists(ByVal RalrivelTreeNodeCollection As TreeNodeCollection, ByVal typeId As String, ByRef flag As Boolean)
         'This method iterates through tree, checks for apply wizard as leaf 
-        For Each node As RalrivelTreeNode In RalrivelTreeNodeCollection
+        For Each node As WicTreeNode In RalrivelTreeNodeCollection
             If IsApplicationWizardFound(node, typeId) Then
                 flag = True
                 Return
             End If
             ' In case of a follow up activity, check for apply wizard on next node as well.
-            Dim nextNode As RalrivelTreeNode = node.NextNode
+            Dim nextNode As WicTreeNode = node.NextNode
 
             If Not nextNode Is Nothing Then
 
@@ -177,7 +177,7 @@ Partial Public Class ctlEvents
         Next
     End Sub
 
-    Private Function IsApplicationWizardFound(ByVal RalrivelTreeNode As RalrivelTreeNode, ByVal typeId As String) As Boolean
+    Private Function IsApplicationWizardFound(ByVal RalrivelTreeNode As WicTreeNode, ByVal typeId As String) As Boolean
         If RalrivelTreeNode.NodeInfo.TypeId = typeId Then
             Return True
         Else
@@ -572,10 +572,10 @@ Partial Public Class ctlEvents
     Public Function CanViewAnOccurence() As Boolean
         ' Grants access on the first role held by the staff member that has the VendorEvents
         ' feature group at Read level or higher.
-        For Each role As Security.Role In [Shared].Security.ApplicationManager.CurrentStaffMember.Roles
+        For Each role As WIC.Security.Role In [Shared].Security.ApplicationManager.CurrentStaffMember.Roles
             If [Shared].Security.ApplicationManager.CurrentStaffMember.IsInRole(role.Name) Then
-                For Each fpli As Security.FeaturePermissionListItem In role.FeaturePermissionListItems
-                    If CType(fpli, Security.FeaturePermissionListItem).FeatureGroup = CType(DashBoardFeatureGroupEnum.VendorEvents, String) AndAlso fpli.AccessLevel >= AccessLevelEnum.Read Then
+                For Each fpli As WIC.Security.FeaturePermissionListItem In role.FeaturePermissionListItems
+                    If CType(fpli, WIC.Security.FeaturePermissionListItem).FeatureGroup = CType(DashBoardFeatureGroupEnum.VendorEvents, String) AndAlso fpli.AccessLevel >= AccessLevelTypeEnum.Read Then
                         Return True
                     End If
                 Next
@@ -584,12 +584,12 @@ Partial Public Class ctlEvents
         Return False
     End Function
 
-    Private Function HasDeletePermission(ByVal Node As RalrivelTreeNode) As Boolean
+    Private Function HasDeletePermission(ByVal Node As WicTreeNode) As Boolean
         ' When the control has no parent form, Nothing is passed in place of the form title.
         Return CheckVendorEventPermissions.HasDeletePermission(Node, If(ParentForm Is Nothing, Nothing, ParentForm.Text))
     End Function
 
-    Private Function HasReassignPermission(ByVal Node As RalrivelTreeNode) As Boolean
+    Private Function HasReassignPermission(ByVal Node As WicTreeNode) As Boolean
         Return CheckVendorEventPermissions.HasReassignPermission(Node, If(ParentForm Is Nothing, Nothing, ParentForm.Text))
     End Function
 

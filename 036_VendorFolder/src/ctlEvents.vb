@@ -14,7 +14,7 @@ Imports RALRIVEL.Windows.Vendor
 Imports vendorFramework
 
 Partial Public Class ctlEvents
-    Inherits RALRIVEL.Windows.Vendor.ctlTabBase
+    Inherits WIC.Windows.Vendor.ctlTabBase
 
     'UserControl overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -53,7 +53,7 @@ Partial Public Class ctlEvents
     Friend WithEvents tbComplianceInv As System.Windows.Forms.TabPage
     Friend WithEvents tbClaims As System.Windows.Forms.TabPage
     Friend WithEvents tbOtherActivities As System.Windows.Forms.TabPage
-    Friend WithEvents tvEventLog As RALRIVEL.Windows.Vendor.RalrivelTreeView
+    Friend WithEvents tvEventLog As WIC.Windows.Vendor.WicTreeView
     Friend WithEvents CtlEventsTabOther As ctlEventsTab
     Friend WithEvents CtlEventsTabMonitoring As ctlEventsTab
     Friend WithEvents CtlEventsTabTraining As ctlEventsTab

@@ -161,7 +161,7 @@ Partial Public Class ctlEventsTab
 
             ' The tab's EventActivity picks which followups are loaded, so each tab instance lists
             ' a different category.
-            dsEventsFollowups = VendorServicesAgent.GetSubTabEventsFollowups(mEventActivity)
+            dsEventsFollowups = Instance.VendorServicesAgent.GetSubTabEventsFollowups(mEventActivity)
             If dsEventsFollowups Is Nothing OrElse dsEventsFollowups.Tables.Contains("EventsFollowups") = False Then
                 ' Without the followups table, the grid keeps what it showed before and no
                 ' RowSelected is raised.
@@ -177,7 +177,7 @@ Partial Public Class ctlEventsTab
                 sFollowupIDs = "-1"
             End If
 
-            ds = VendorServicesAgent.GetEventsandActivities(mVendorInfo.Vendor.VendorId, sFollowupIDs, sFollowupIDs, contractStartDate, contractEndDate)
+            ds = Instance.VendorServicesAgent.GetEventsandActivities(mVendorInfo.Vendor.VendorId, sFollowupIDs, sFollowupIDs, contractStartDate, contractEndDate)
             dgEventsActivities.DataSource = Nothing
 
             Me.dgEventsActivities.ColumnCount = 0

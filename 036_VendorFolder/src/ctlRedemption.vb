@@ -100,7 +100,7 @@ Public Class ctlRedemption
         Dim fiscalYearCountTotal As Int16 = 0
         Try
             'Grab all of the fiscal years for this vendor
-            xmlResults = ServiceInstance.VendorServices().GetVendorFiscalYears(mVendorId)
+            xmlResults = ServiceAgents.ServiceInstance.VendorServices().GetVendorFiscalYears(mVendorId)
             Translator.fromXML(xmlResults, fiscalYears)
             fiscalYearCountTotal = fiscalYears.Count
 
@@ -120,7 +120,7 @@ Public Class ctlRedemption
                 ' defaults to the year of the calendar start date in process control.
                 nudYear.Maximum = 2099
                 nudYear.Minimum = 1999
-                Translator.fromXML(ServiceInstance.SystemServices().GetProcessControlInfo(), processControl)
+                Translator.fromXML(ServiceAgents.ServiceInstance.SystemServices().GetProcessControlInfo(), processControl)
                 nudYear.Value = processControl.CalendarCurrentYearStartDate.Year
             End If
 
@@ -142,7 +142,7 @@ Public Class ctlRedemption
         Dim RedemptionTotal As Decimal
 
         Try
-            xmlResults = ServiceInstance.VendorServices().GetRedemptionHistory(mVendorId, Convert.ToInt32(nudYear.Value))
+            xmlResults = ServiceAgents.ServiceInstance.VendorServices().GetRedemptionHistory(mVendorId, Convert.ToInt32(nudYear.Value))
             mRedemptionHistoryItems = New RedemptionHistoryItems
             'translate results into object
             Translator.fromXML(xmlResults, mRedemptionHistoryItems)
@@ -218,7 +218,7 @@ Public Class ctlRedemption
             Dim userProfileXML As String
 
             Translator = New Translator
-            userProfileXML = ServiceInstance.SystemServices().GetUserProfile(ApplicationManager.CurrentStaffMember.Identity.Name)
+            userProfileXML = ServiceAgents.ServiceInstance.SystemServices().GetUserProfile(ApplicationManager.CurrentStaffMember.Identity.Name)
             Translator.fromXML(userProfileXML, user)
 
             ' Sized for exactly the three parameters set below.
@@ -311,7 +311,7 @@ Public Class ctlRedemption
         Dim xmlResults As String
 
         Try
-            xmlResults = ServiceInstance.VendorServices().GetVendor(mVendorId)
+            xmlResults = ServiceAgents.ServiceInstance.VendorServices().GetVendor(mVendorId)
             vendor = CType(Utilities.FromXMLToObject(xmlResults, vendor.GetType), Vendor_App)
 
             ' Vendor id, name and stamp number are copied onto every item because the report

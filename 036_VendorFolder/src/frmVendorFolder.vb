@@ -236,7 +236,7 @@ Public Class frmVendorFolder
 
                             '*************************************************************
                             'Save changes to the demographics tab
-                            mStringResult = ServiceInstance.VendorServices().SaveVendorInfo(mStringXML)
+                            mStringResult = ServiceAgents.ServiceInstance.VendorServices().SaveVendorInfo(mStringXML)
                             ' The service returns the saved vendor as XML, and it replaces the
                             ' working copy.
                             mVendorInfo = CType(Utilities.FromXMLToObject(mStringResult, mVendorInfo.GetType), VendorInfo)
@@ -702,7 +702,7 @@ Public Class frmVendorFolder
                     Exit Sub
             End Select
 
-            xmlVendorInfo = ServiceInstance.VendorServices().GetVendorInfo(mVendorInfo.Vendor.VendorId)
+            xmlVendorInfo = ServiceAgents.ServiceInstance.VendorServices().GetVendorInfo(mVendorInfo.Vendor.VendorId)
             mVendorInfo = CType(Utilities.FromXMLToObject(xmlVendorInfo, mVendorInfo.GetType), VendorInfo)
             CtlDemographics.VendorInfo = mVendorInfo
             CtlEvents.VendorInfo = mVendorInfo

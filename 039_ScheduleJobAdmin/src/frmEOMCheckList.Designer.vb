@@ -15,7 +15,7 @@ Partial Public Class frmEOMCheckList
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents grpVerificationMessageChecklist As RALRIVEL.Windows.Common.GroupBox
+    Friend WithEvents grpVerificationMessageChecklist As WIC.Windows.Common.GroupBox
     Friend WithEvents lblEOMProcessText As System.Windows.Forms.Label
     Friend WithEvents lblEOMProcessValue As System.Windows.Forms.Label
     Friend WithEvents lblScheduleEndOfMonthText As System.Windows.Forms.Label
@@ -29,7 +29,7 @@ Partial Public Class frmEOMCheckList
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Me.grpVerificationMessageChecklist = New RALRIVEL.Windows.Common.GroupBox(Me.components)
+        Me.grpVerificationMessageChecklist = New WIC.Windows.Common.GroupBox(Me.components)
         Me.lblScheduleEndOfMonthValue = New System.Windows.Forms.Label
         Me.lblScheduleEndOfMonthText = New System.Windows.Forms.Label
         Me.lblEOMProcessText = New System.Windows.Forms.Label

@@ -15,7 +15,7 @@ Partial Public Class frmFileManagement
 	Private components As System.ComponentModel.IContainer
 
 	Friend WithEvents btnApply As System.Windows.Forms.Button
-	Friend WithEvents grpFileManagementAdmin As RALRIVEL.Windows.Common.GroupBox
+	Friend WithEvents grpFileManagementAdmin As WIC.Windows.Common.GroupBox
 	Friend WithEvents chkRemoveCurrentlyExe As System.Windows.Forms.CheckBox
 	Friend WithEvents chkPurgeJobStatus As System.Windows.Forms.CheckBox
 	Friend WithEvents lblProcessID As System.Windows.Forms.Label
@@ -28,7 +28,7 @@ Partial Public Class frmFileManagement
 	'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Me.grpFileManagementAdmin = New RALRIVEL.Windows.Common.GroupBox(Me.components)
+        Me.grpFileManagementAdmin = New WIC.Windows.Common.GroupBox(Me.components)
         Me.cboProcessID = New System.Windows.Forms.ComboBox
         Me.lblProcessID = New System.Windows.Forms.Label
         Me.chkPurgeJobStatus = New System.Windows.Forms.CheckBox

@@ -68,7 +68,7 @@ Partial Public Class frmFileManagement
 		' Setup the Help File
         HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & "..\help\JobAdmn.chm"
 
-		Dim oResourceManager As New Ralrivel.Common.ResourceManager()
+		Dim oResourceManager As New WIC.Common.ResourceManager()
 
 		Try
 			'get icon and assign to the form

@@ -732,6 +732,30 @@ Public Class Dictionary
         TerminationReasons = dcTermReason
         PreferredLanguage = dcLanguage
         BloodlevelExcReason = dcReasonBloodworkNotCollected
+        EBTJPMCatSubcatUOM = dcEBTJPMCatSubcatUOM
+        LegalMunicipalityAltitude = dcAltitude
+        Altitude = dcAltitude
+        EducationTopicType = dcNutritionEducationType
+        EducationMethodType = dcNutritionEducationMethod
+        DistributionRule = dcFoodDistributionRule
+        RebateContract = dcRebate
+        ProrationRuleCentsWeight = dcProrationRule
+        BreastfeedingAmount = dcBFAmountCode
+        VendorTypeCode = dcVendorType
+        StoreTypes = dcVendorType
+        EBTMARCalculationMethod = dcEBTMARCalcMethod
+        EBTBenefitUnit = dcEbtNationalUpcBenefitUnits
+        EBTPriceType = dcEbtNationalUpcPriceType
+        EBTProductStatus = dcEbtNationalUpcStatus
+        DairyProductStatus = dcEbtNationalUpcStatus
+        APLType = dcAplType
+        AssignmentMethod = dcRiskAssignmentMethod
+        DictionaryCategoryAddressType = dcAddressType
+        MonthCode = dcMONTH
+        VendorAdministration = dcEventType
+        VendorOwnerShipStructures = dcOwnerType
+        VendorStatusTypes = dcVendorListStatus
+        VendorStatuses = dcVendorListStatus
     End Enum
 
     ''' <summary>Event type codes (dcEventType) of vendor visits.</summary>

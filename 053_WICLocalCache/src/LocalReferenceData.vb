@@ -358,6 +358,9 @@ Public Class LocalReferenceData
         DocumentImageTypes = DocumentImageType
         HivManagerRaceEthnicity = RaceEthnicity
         ReferenceDictionaryItemTable = ReferenceDictionary
+        Age_Category = AgeCategory
+        PeerGroupTable = PeerGroup
+        ServiceSiteTable = ServiceSite
     End Enum
 
     Private mDataPath As String

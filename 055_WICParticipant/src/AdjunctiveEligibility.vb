@@ -8,7 +8,7 @@ Imports DRALENIA.BPDS
 ''' Wraps the typed dataset of the adjunctive programs (ADJUNCTIVEINCOMEELIGIBILITY rows, keyed by ADJUNCTIVEID:
 ''' food stamps, TANF, Medicaid, FDPIR and others) and answers the lookups the income screens make on it.
 ''' </summary>
-Public Class AdjunctiveEligibility
+Partial Public Class AdjunctiveEligibility
 
 #Region " Member Variables "
 

@@ -51,4 +51,27 @@ Public Enum EventsTypeEnum As Integer
     Affiliate_Change = -8
     ScanDocument = Document
     VendorAuditOccurence = InventoryAudit
+    Audit = InventoryAudit
+    ApprovalLetter = Applicant
+    VendorStampReplacementEvent = StampReplacement
+    FollowupActivity = SanctionAssesed
+    Probation = FollowupActivitiesTypeEnum.Probation
+    Violation = FollowupActivitiesTypeEnum.ViolationFound
+    Rescission = FollowupActivitiesTypeEnum.Rescission
+    Collection = FollowupActivitiesTypeEnum.Collection
+    ReturnFaPToVendor = FollowupActivitiesTypeEnum.StampReturned
+    AbuseOrNoncompliance = FollowupActivitiesTypeEnum.AbuseNoted
+    InvoiceTransaction = -9
+    CorrespondenceForDisqualificationEvent = -10
+    DocumentReview = -11
+    NoteToFile = -12
+    CustomEvent = -13
+    CorrespondenceForCureOrDefaultEvent = -14
+    DisbarmentProposalEvent = -15
+    ExtensionApprovalLetter = -16
+    ProposedCurePlan = -17
+    CureNotConfirmed = -18
+    InventoryAuditSecondVisitWithCurePeriod = -19
+    NonComplianceBuy = -20
+    ApplicantWithdrawalLetter = -21
 End Enum

@@ -32,6 +32,10 @@ Public Enum WholesalerTypeEnum
     Pharmacy = PharmacyWholesaler
     Formula = FormulaWholesaler
     Milk = MilkWholesaler
+    PrimaryGroceryWholesaler = GroceryWholesaler
+    LicensedFormulaWholesaler = FormulaWholesaler
+    Undefined = All
+    Wholesaler = All
 End Enum
 Public Enum ViolationCategoryEnumType
     ViolationType = 0
@@ -111,6 +115,13 @@ Public Enum FollowupActivitiesTypeEnum
     GeneralFollowup = LetterSent
     Blank = LetterSent
     ScheduledTraining = LetterSent
+    DropVendor = Termination
+    BeginApplication = LogApplication
+    CompleteforProvisionalEnrollment = ApplicationWizard
+    CompleteforEnrollment = ContractIssued
+    Violation = ViolationFound
+    Warning = -16
+    ViolationforFirstOccurrence = -17
 End Enum
 ''' <summary>
 ''' With no explicit values, members take 0 to 3 in declaration order, so reordering changes their
@@ -123,6 +134,20 @@ Public Enum VendorInfoChangedEnum
     VICEvents
     Documentation = VICEvents
     VendorOccDoc = VICEvents
+    VendorStatusChanged = VICVendorStatus
+    DropVendor = VICVendorStatus
+    VendorStampChanged = VICStampNumber
+    EventsChanged = VICEvents
+    AddOccurence = 4
+    EditOccurence = 5
+    RefreshChangesToDB = 6
+    Events = RefreshChangesToDB
+    EventLog = RefreshChangesToDB
+    VendorEventChanged = RefreshChangesToDB
+    EventDeleted = RefreshChangesToDB
+    DelEventsActivities = RefreshChangesToDB
+    None = RefreshChangesToDB
+    Unknown = RefreshChangesToDB
 End Enum
 ''' <summary>
 ''' osNone is 0, the default for an unassigned value.
@@ -284,4 +309,10 @@ Public Enum VendorLetterTypeEnum
     AnnualTrainingInvitation = vltNewVendorTraining
     AppointmentLetterToVendor = vltInteractiveTraining
     SpecialTrainingInvitation = vltSpecialTraining
+    BlankDocLetter = vltVendorApplication
+    VA1AHSanctionLetter = vltDistrictApplication
+    VA1Booklet = vltPharmacyApplication
+    AnyVendorAppBooklet = vltPharmacyChainApplication
+    WaitingListAcknowledgementLetter = vltWaitingLetter
+    VendorTrainingPlanLetter = vltSpecialTraining
 End Enum

@@ -23,6 +23,7 @@ Public Class VendorStatusEnum
     Public Enum VendorEventOrActivity
         VendorEvent
         Activity
+        [Event] = VendorEvent
     End Enum
 
 

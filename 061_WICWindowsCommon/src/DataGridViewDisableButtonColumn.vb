@@ -1,5 +1,5 @@
 ''' <summary>
-''' Button column whose buttons are drawn disabled in read-only cells.
+''' Button column whose buttons are drawn disabled in read-only or disabled cells.
 ''' </summary>
 Public Class DataGridViewDisableButtonColumn
     Inherits DataGridViewButtonColumn
@@ -17,8 +17,32 @@ End Class
 Public Class DataGridViewDisableButtonCell
     Inherits DataGridViewButtonCell
 
+    Private mEnabled As Boolean = True
+
+    ''' <summary>
+    ''' False draws the button disabled, as a read-only cell is drawn; the screens read it back to
+    ''' ignore clicks on a disabled button.
+    ''' </summary>
+    Public Property Enabled() As Boolean
+        Get
+            Return mEnabled
+        End Get
+        Set(ByVal value As Boolean)
+            mEnabled = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' A new row's cells are cloned from the column's template, so the clone keeps Enabled.
+    ''' </summary>
+    Public Overrides Function Clone() As Object
+        Dim cell As DataGridViewDisableButtonCell = CType(MyBase.Clone(), DataGridViewDisableButtonCell)
+        cell.Enabled = mEnabled
+        Return cell
+    End Function
+
     Protected Overrides Sub Paint(ByVal graphics As Graphics, ByVal clipBounds As Rectangle, ByVal cellBounds As Rectangle, ByVal rowIndex As Integer, ByVal elementState As DataGridViewElementStates, ByVal value As Object, ByVal formattedValue As Object, ByVal errorText As String, ByVal cellStyle As DataGridViewCellStyle, ByVal advancedBorderStyle As DataGridViewAdvancedBorderStyle, ByVal paintParts As DataGridViewPaintParts)
-        If Not Me.ReadOnly Then
+        If mEnabled AndAlso Not Me.ReadOnly Then
             MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts)
             Exit Sub
         End If

@@ -36,6 +36,10 @@ Public NotInheritable Class ctlAddressManager
         ParentMail = VendorMailingAddress
         ParentBank = VendorBankingAddress
         Generic = General
+        PhysicalAddress = VendorPhysicalAddress
+        MailAddress = VendorMailingAddress
+        BankingAddress = VendorBankingAddress
+        None = General
     End Enum
     Public Event AddressFound(ByVal sender As Object)
 

@@ -34,6 +34,7 @@ Public NotInheritable Class ctlContactManager
         NewVendorContact
         EmployeeContact = Corporate
 
+        WICAgent = WicContact
     End Enum
 
     ''' <summary>

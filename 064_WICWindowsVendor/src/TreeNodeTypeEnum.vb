@@ -12,4 +12,12 @@ Public Enum TreeNodeTypeEnum
     ''' <summary>Followup activity under event</summary>   
     tntFollowupActivity
     tntActivity = tntFollowupActivity
+    Root = tntRootNode
+    [Event] = tntEvent
+    VendorEvent = tntEvent
+    InterventionGeneric = tntEvent
+    Activity = tntFollowupActivity
+    VendorActivity = tntFollowupActivity
+    CreateEvent = tntFollowupActivity
+    InvoiceSummary = -1
 End Enum

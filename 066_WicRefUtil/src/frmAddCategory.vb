@@ -106,7 +106,7 @@ Public Class frmAddCategory
 
         lTranslator = New DataSetTranslator
         lTranslator.WriteXMLResponse(ds, strXml, String.Empty, String.Empty)
-        lResults = ServiceInstance.FoodInstrumentServices.SaveEBTCatsSubcats(strXml)
+        lResults = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.SaveEBTCatsSubcats(strXml)
         ' If the service reports an exception, this throws before the confirmation, and
         ' CategoryAdded stays empty.
         lTranslator.CheckForException(lResults)

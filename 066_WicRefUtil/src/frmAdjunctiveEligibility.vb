@@ -883,19 +883,19 @@ Public Class frmAdjunctiveEligibility
                         ' The message names the option by the text box Tag, a fixed key, not by
                         ' the typed name.
                         mErrorMsg = "The Name entered for the adjunctive eligibility option '" & mNameTextBox.Tag & "' already exists. Please enter a different value."
-                        mBrokenRules.Add(Rule.LevelTypeEnum.SaveLevel, mErrorMsg, "", CStr(mNameTextBox.Tag))
+                        mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.SaveLevel, mErrorMsg, "", CStr(mNameTextBox.Tag))
                         mNameTextBox.Focus()
                     Else
                         mAdjunctiveEligibility.UpdateRow(mAdjunctiveID, Type, mName, mActive, mIOnly, mUpdatedBy)
                     End If
                 Else
                     mErrorMsg = "An entry is required for the Name of the adjunctive eligibility option."
-                    mBrokenRules.Add(Rule.LevelTypeEnum.SaveLevel, mErrorMsg, "", CStr(mNameTextBox.Tag))
+                    mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.SaveLevel, mErrorMsg, "", CStr(mNameTextBox.Tag))
                     mNameTextBox.Focus()
                 End If
             End With
         Catch ex As Exception
-            mBrokenRules.Add(Rule.LevelTypeEnum.SaveLevel, ex.Message, "", "")
+            mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.SaveLevel, ex.Message, "", "")
         Finally
             ' Every failure, including an exception from the update itself, leaves as a
             ' FormVerificationException. When it is thrown, the next line does not run.

@@ -237,7 +237,7 @@ Public Class frmBFContactTopics
 
                             ' The grid row number is used as the collection index, so the grid's
                             ' row order must match the collection's order.
-                            mBFContactTopics.Item(dgBFContactTopics.CurrentCell.RowNumber) = .SelectedBFContactTopic
+                            CType(mBFContactTopics, ArrayList)(dgBFContactTopics.CurrentCell.RowNumber) = .SelectedBFContactTopic
                             .Dispose()
                             dgBFContactTopics.DataSource = Nothing
                             dgBFContactTopics.DataSource = mBFContactTopics

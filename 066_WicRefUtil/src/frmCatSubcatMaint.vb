@@ -44,7 +44,7 @@ Public Class frmCatSubcatMaint
 
     Private Sub FillCategories()
         cboCategory.Items.Clear()
-        Dim ebtDS As dsFoodInstruments = FoodInstrumentServiceAgent.GetEbtCatSubcatDataset(False)
+        Dim ebtDS As dsFoodInstruments = Instance.FoodInstrumentServiceAgent.GetEbtCatSubcatDataset(False)
 
         'we saved the UOM as a Code Value in the DB. to display the description we need to 
         'lookup the UOM in the JPMUOM list embedded in the DataGridView and
@@ -232,7 +232,7 @@ Public Class frmCatSubcatMaint
             Dim swriter As New WIC.Common.DataSetTranslator
             swriter.WriteXMLResponse(ds, strXMLIn, "", "")
 
-            Dim responseXML As String = FoodInstrumentServices.SaveEBTCatsSubcats(strXMLIn)
+            Dim responseXML As String = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.SaveEBTCatsSubcats(strXMLIn)
             swriter.CheckForException(responseXML)
 
             Dim stringReader As New StringReader(responseXML)

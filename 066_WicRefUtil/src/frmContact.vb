@@ -384,7 +384,7 @@ Public Class frmContact
       t.toXML(mContact, xml)
 
 			'Save the Contact the following is all you need to do to save and fetch updated values like ids to the business object. 
-			strResult = ServiceInstance.SystemServices().SaveContact(xml)
+			strResult = WIC.ServiceAgents.ServiceInstance.SystemServices().SaveContact(xml)
 			t.fromXML(strResult, mContact)
 
       ' Reached only when verification and the save both succeed. Any failure goes to

@@ -297,7 +297,7 @@ Public Class frmCountyCityByZip
 
                         ' This relies on the current cell not moving while the modal dialog is
                         ' open.
-                        mCountyCityByZipItems(dgCountyCityByZipItems.CurrentCell.RowNumber) = mfrmUpdateCountyCityByZip.SelectedCountyCityByZip
+                        CType(mCountyCityByZipItems, ArrayList)(dgCountyCityByZipItems.CurrentCell.RowNumber) = mfrmUpdateCountyCityByZip.SelectedCountyCityByZip
 
                         mfrmUpdateCountyCityByZip.Dispose()
                         dgCountyCityByZipItems.DataSource = Nothing

@@ -282,7 +282,7 @@ Public Class frmFoodDistributionItems
         ' Set the state EBT flag to enable/disable EBT in the update form
         frm.IsEBTEnabled = mServiceSites.IsStateEbtEnabled
 
-        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
           mFoodDistributionItems.Add(frm.SelectedFoodDistributionItem)
           frm.Dispose()
@@ -329,11 +329,11 @@ Public Class frmFoodDistributionItems
           ' Set the state EBT flag to enable/disable EBT in the update form
           frm.IsEBTEnabled = mServiceSites.IsStateEbtEnabled
 
-          If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+          If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
             ' The edited item replaces the original at the same position instead of being
             ' appended.
-            mFoodDistributionItems(Me.dgFoodDistributionItems.CurrentCell.RowNumber) = frm.SelectedFoodDistributionItem
+            CType(mFoodDistributionItems, ArrayList)(Me.dgFoodDistributionItems.CurrentCell.RowNumber) = frm.SelectedFoodDistributionItem
             ' The row is read before the rebind below, which resets the current cell, so the
             ' edited row can be selected again afterwards.
             Dim rowNum = Me.dgFoodDistributionItems.CurrentCell.RowNumber

@@ -1,5 +1,5 @@
 Partial Class frmFoodItems
-    Inherits DRALENIA.NORTARIX.Windows.Forms.Form
+    Inherits DRALENIA.BPDS.Windows.Forms.Form
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

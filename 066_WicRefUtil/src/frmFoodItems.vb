@@ -2,7 +2,7 @@ Option Explicit On
 
 Imports System.Collections.Generic
 
-Imports DRALENIA.NORTARIX.DataAccess
+Imports DRALENIA.BPDS.DataAccess
 Imports WIC.Common
 Imports WIC.FoodInstruments
 
@@ -42,8 +42,8 @@ Public Class frmFoodItems
 
     Private Sub LoadDataAndGrid()
         Dim strfoodItems As String
-        Dim objTranslator As DRALENIA.NORTARIX.DataAccess.Translator
-        objTranslator = New DRALENIA.NORTARIX.DataAccess.Translator()
+        Dim objTranslator As DRALENIA.BPDS.DataAccess.Translator
+        objTranslator = New DRALENIA.BPDS.DataAccess.Translator()
         strfoodItems = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.GetAllFoodItems()
         objTranslator.fromXML(strfoodItems, mFoodItems)
 
@@ -384,7 +384,7 @@ Public Class frmFoodItems
         strfii = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.GetFoodItemInfo(FoodItemID)
 
         fii = New FoodItemInfo()
-        Dim translator As New DRALENIA.NORTARIX.DataAccess.Translator()
+        Dim translator As New DRALENIA.BPDS.DataAccess.Translator()
         translator.fromXML(strfii, fii)
         frm.FoodItemInfo = fii
 
@@ -393,7 +393,7 @@ Public Class frmFoodItems
 
             ' Only the cache and the shown cells of this row are updated; the list is not
             ' reloaded.
-            mFoodItems.Item(FoodItemIndex) = frm.FoodItemInfo.FoodItem
+            CType(mFoodItems, ArrayList)(FoodItemIndex) = frm.FoodItemInfo.FoodItem
             dgv.Rows(rowNumber).Cells("FoodItemID").Value = mFoodItems.Item(FoodItemIndex).FoodItemId
             dgv.Rows(rowNumber).Cells("FoodItem").Value = mFoodItems.Item(FoodItemIndex).Description
             dgv.Rows(rowNumber).Cells("isActive").Value = mFoodItems.Item(FoodItemIndex).IsActive
@@ -459,8 +459,8 @@ Public Class frmFoodItems
                     deleteString = ""
 
                     Dim strDeletefoodItems As String
-                    Dim foodItemObjTranslator As DRALENIA.NORTARIX.DataAccess.Translator
-                    foodItemObjTranslator = New DRALENIA.NORTARIX.DataAccess.Translator()
+                    Dim foodItemObjTranslator As DRALENIA.BPDS.DataAccess.Translator
+                    foodItemObjTranslator = New DRALENIA.BPDS.DataAccess.Translator()
                     foodItemObjTranslator.toXML(mFoodItems.Item(FoodItemIndex), deleteString)
                     strDeletefoodItems = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.DeletefoodItem(deleteString)
 
@@ -733,7 +733,7 @@ Public Class frmFoodItems
         ds = New DataSet()
         ds.ReadXmlSchema(ms)
 
-        Dim fimapping As DRALENIA.NORTARIX.DataAccess.FieldMapping
+        Dim fimapping As DRALENIA.BPDS.DataAccess.FieldMapping
 
         Dim fi As New FoodItem
 
@@ -1131,7 +1131,7 @@ Public Class frmFoodItems
                     strMessage = String.Empty
 
                     item = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent.SaveFoodItem(item)
-                    mFoodItems.Item(FoodItemIndex) = item
+                    CType(mFoodItems, ArrayList)(FoodItemIndex) = item
                     mHasChanges = False
                     mEventCancelled = False
                 End If

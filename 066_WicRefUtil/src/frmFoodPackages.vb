@@ -300,14 +300,14 @@ Public Class frmFoodPackages
 				mFoodPackageInfo = New FoodPackageInfo
 				mFoodItems = New FoodItems
 
-				serviceResult = ServiceInstance.FoodInstrumentServices.GetFoodPackageInfo()
+				serviceResult = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.GetFoodPackageInfo()
 
 				xlator = New DataAccess.Translator
 				xlator.fromXML(serviceResult, mFoodPackageInfo)
 
 				' Food items must be loaded before DisplayData runs, because item node captions
 				' look up food item names in mFoodItems.
-				serviceResult = ServiceInstance.FoodInstrumentServices.GetAllFoodItems()
+				serviceResult = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.GetAllFoodItems()
 				xlator = New DataAccess.Translator
 				xlator.fromXML(serviceResult, mFoodItems)
 
@@ -365,7 +365,7 @@ Public Class frmFoodPackages
 							xlator = New DataAccess.Translator()
 							xlator.toXML(matchingFoodPackages(0), xmlIn)
 
-							Dim deleteResults As String = ServiceInstance.FoodInstrumentServices.DeleteFoodPackage(xmlIn)
+							Dim deleteResults As String = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.DeleteFoodPackage(xmlIn)
 							' An empty service reply means the delete succeeded. Only then are the
 							' local collection and the tree node removed; any other reply leaves
 							' both untouched.
@@ -389,7 +389,7 @@ Public Class frmFoodPackages
 
 							' xmlIn is reused to hold the service reply, and an empty reply means
 							' success, as for packages.
-							xmlIn = ServiceInstance.FoodInstrumentServices.DeleteFoodPackageItem(xmlIn)
+							xmlIn = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.DeleteFoodPackageItem(xmlIn)
 							If xmlIn = "" Then
 								mFoodPackageInfo.FoodPackageItems.Remove(matchingPackageItems(0))
 								tvFoodPackage.SelectedNode.Remove()
@@ -776,7 +776,7 @@ Public Class frmFoodPackages
 		Try
 			' Add, edit and delete all require Update access to the FoodPackages feature;
 			' otherwise message 5109 names the refused action.
-			If CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, FeatureTypeEnum.FoodPackages) Then
+			If ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, FeatureTypeEnum.FoodPackages) Then
 				DeleteFoodPackage()
 			Else
 				MsgBox(ResourceManager.GetString(5109, "delete", WindowTitle), MsgBoxStyle.Exclamation, Me.Text)
@@ -791,7 +791,7 @@ Public Class frmFoodPackages
 	Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
 		Me.Cursor = Cursors.WaitCursor
 		Try
-			If CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, FeatureTypeEnum.FoodPackages) Then
+			If ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, FeatureTypeEnum.FoodPackages) Then
 				AddFoodPackage()
 			Else
 				MsgBox(ResourceManager.GetString(5109, "add", WindowTitle), MsgBoxStyle.Exclamation, Me.Text)
@@ -806,7 +806,7 @@ Public Class frmFoodPackages
 	Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
 		Me.Cursor = Cursors.WaitCursor
 		Try
-			If CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, FeatureTypeEnum.FoodPackages) Then
+			If ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, FeatureTypeEnum.FoodPackages) Then
 				Dim filters As DataAccess.Filters
 				Dim currentTag As String
 				currentTag = CStr(tvFoodPackage.SelectedNode.Tag)
@@ -909,14 +909,14 @@ Public Class frmFoodPackages
 		' action runs.
 		Select Case Me.tbOperations.Buttons.IndexOf(e.Button)
 			Case CInt(0)  ' Add
-				If CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, FeatureTypeEnum.FoodPackages) Then
+				If ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, FeatureTypeEnum.FoodPackages) Then
 					AddFoodPackage()
 				Else
 					MsgBox(ResourceManager.GetString(5109, "add", WindowTitle), MsgBoxStyle.Exclamation, Me.Text)
 				End If
 
 			Case CInt(1)  ' Delete
-				If CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, FeatureTypeEnum.FoodPackages) Then
+				If ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, FeatureTypeEnum.FoodPackages) Then
 					DeleteFoodPackage()
 				Else
 					MsgBox(ResourceManager.GetString(5109, "delete", WindowTitle), MsgBoxStyle.Exclamation, Me.Text)

@@ -174,7 +174,7 @@ Public Class frmMaintainImagesAndLogosAddNew
             If mMaxImageSize Is Nothing OrElse (Not TypeOf mMaxImageSize Is Long) Then
                 'Since the incoming data is Base64 string, the actual value is 75% of the Web.config setting
                 'Arrived @ WD 14383
-                mMaxImageSize = ServiceAgents.Instance.SystemServicesAgent.GetMaxRequestLength(32768L) * 0.75
+                mMaxImageSize = WIC.ServiceAgents.Instance.SystemServicesAgent.GetMaxRequestLength(32768L) * 0.75
             End If
             Return mMaxImageSize
         End Get
@@ -369,7 +369,7 @@ Public Class frmMaintainImagesAndLogosAddNew
             Dim ds As DataSet
             ' The duplicate check runs even when errors were already found. In Edit mode with no
             ' new file, ImageHash may be Nothing.
-            ds = ServiceAgents.Instance.VendorServicesAgent.CheckLogo(LogoID, txtDescription.Text, ImageHash)
+            ds = WIC.ServiceAgents.Instance.VendorServicesAgent.CheckLogo(LogoID, txtDescription.Text, ImageHash)
             If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
                 ' Only the first row of the "Result" table is read.
                 Dim dr As DataRow = ds.Tables("Result").Rows(0)
@@ -394,7 +394,7 @@ Public Class frmMaintainImagesAndLogosAddNew
                 ' Yes accepts the upload anyway.
                 If bIsDuplicateHash Then
                     Dim Message As String = Constants.DuplicateMessagePrefix & ResourceManager.GetString(10617D, "upload", "image or logo")
-                    If Me.AskQuestion(Message, Me.Text) = Windows.Forms.DialogResult.Yes Then
+                    If Me.AskQuestion(Message, Me.Text) = System.Windows.Forms.DialogResult.Yes Then
                         Return True
                     Else
                         Return False
@@ -491,7 +491,7 @@ Public Class frmMaintainImagesAndLogosAddNew
     Private Sub frmMaintainImagesAndLogosAddNew_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.WicAdmin, HelpIntegration.MainExecutableModeEnum.Default)
-            HelpProvider1.SetHelpNavigator(Me, Windows.Forms.HelpNavigator.TopicId)
+            HelpProvider1.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.TopicId)
             HelpProvider1.SetHelpKeyword(Me, "400200")
 
             ' Entries in the file name box are matched against the UNC pattern from BusinessRules.
@@ -504,7 +504,7 @@ Public Class frmMaintainImagesAndLogosAddNew
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Try
-            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         Catch exc As Exception
             Me.HandleException(exc, Me.Text)
@@ -519,14 +519,14 @@ Public Class frmMaintainImagesAndLogosAddNew
 
             If Verify() Then
                 Me.Cursor = Cursors.Default
-                Me.DialogResult = Windows.Forms.DialogResult.OK
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Me.Close()
                 Return
             End If
 
             Me.Cursor = Cursors.Default
             ' None keeps the dialog open after a cancelled duplicate prompt.
-            Me.DialogResult = Windows.Forms.DialogResult.None
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
             Return
         Catch exc As Exception
             Me.Cursor = Cursors.Default
@@ -559,7 +559,7 @@ Public Class frmMaintainImagesAndLogosAddNew
             fileOpenDlg.CheckPathExists = True
 
             'Display the dialog box and get any user selected files.
-            If fileOpenDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If fileOpenDlg.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
                 txtFileName.Text = fileOpenDlg.FileName
 

@@ -195,7 +195,7 @@ Public Class frmManageRequiredFields
             ' The whole collection is serialized, including the records of categories other than
             ' the one shown.
             BTranslator.toXML(CType(mRequiredFields, BusinessObjectCollection), strXml)
-            strXml = ServiceInstance.SystemServices().SaveRequiredFields(strXml)
+            strXml = WIC.ServiceAgents.ServiceInstance.SystemServices().SaveRequiredFields(strXml)
 
         Catch ex As Exception
             ' Errors are handled here and not rethrown, so the OK button's Close runs whether or

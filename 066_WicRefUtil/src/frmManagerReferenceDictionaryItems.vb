@@ -101,7 +101,7 @@ Public Class frmManagerReferenceDictionaryItems
             Dim lstrXML As String
             Dim lobjBook As New RefDictionaryCategory
             Dim lobjBooks As New RefDictionaryCategories
-            lstrXML = ServiceInstance.SystemServices().GetReferenceDictionaryCategories()
+            lstrXML = WIC.ServiceAgents.ServiceInstance.SystemServices().GetReferenceDictionaryCategories()
 
             lobjTranslator.fromXML(lstrXML, lobjBooks)
 
@@ -116,7 +116,7 @@ Public Class frmManagerReferenceDictionaryItems
                 lobjBooks = Nothing
             End If
             lobjTranslator = New Translator
-            lstrXML = ServiceInstance.SystemServices().GetReferenceDictionaryItems()
+            lstrXML = WIC.ServiceAgents.ServiceInstance.SystemServices().GetReferenceDictionaryItems()
             lobjTranslator.fromXML(lstrXML, mDictionaryListItems)
 
             Dim lobjFilters1 As New Filters
@@ -306,7 +306,7 @@ Public Class frmManagerReferenceDictionaryItems
                     lobjUpdateReferenceDictionaryItem.RefDictionaryCategory = mRefDictionaryCategories(cboCategory.SelectedIndex)
 
                     If lobjUpdateReferenceDictionaryItem.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                        mDisplayedDictionaryListItems.Item(dgReferenceDictionary.CurrentCell.RowNumber) = lobjUpdateReferenceDictionaryItem.SelectedReferenceDictionaryItem
+                        CType(mDisplayedDictionaryListItems, ArrayList)(dgReferenceDictionary.CurrentCell.RowNumber) = lobjUpdateReferenceDictionaryItem.SelectedReferenceDictionaryItem
                         lobjUpdateReferenceDictionaryItem.Dispose()
 
                         DisplayData(False)
@@ -498,7 +498,7 @@ Public Class frmManagerReferenceDictionaryItems
 
                     lobjTranslator.toXML(mDisplayedDictionaryListItems, lstrXML)
                     ' The service returns the saved items, and they replace the displayed list.
-                    lstrXML = ServiceInstance.SystemServices().SaveReferenceDictionaryItems(lstrXML)
+                    lstrXML = WIC.ServiceAgents.ServiceInstance.SystemServices().SaveReferenceDictionaryItems(lstrXML)
                     mDisplayedDictionaryListItems = New ReferenceDictionaryItems
                     lobjTranslator = New Translator
                     lobjTranslator.fromXML(lstrXML, mDisplayedDictionaryListItems)
@@ -561,7 +561,7 @@ Public Class frmManagerReferenceDictionaryItems
 
         Try
             lobjTranslator.toXML(mDisplayedDictionaryListItems, lstrXML)
-            lstrXML = ServiceInstance.SystemServices().SaveReferenceDictionaryItems(lstrXML)
+            lstrXML = WIC.ServiceAgents.ServiceInstance.SystemServices().SaveReferenceDictionaryItems(lstrXML)
             lobjTranslator.fromXML(lstrXML, mDisplayedDictionaryListItems)
         Catch loException As Exception
             Throw loException

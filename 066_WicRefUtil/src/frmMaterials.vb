@@ -185,7 +185,7 @@ Public Class frmMaterials
         Catch ex As Exception
             ' btnCancel carries DialogResult.Cancel. Clearing it keeps the dialog open when saving
             ' fails, for example on a verification error.
-            Me.DialogResult = Windows.Forms.DialogResult.None
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
             Me.HandleException(ex, Me.Text)
         End Try
 
@@ -591,7 +591,7 @@ Public Class frmMaterials
     End Sub
 
     Private Function GetMaterial() As dsMaterial
-        Dim xml As String = ServiceInstance.ParticipantServices.GetMaterial()
+        Dim xml As String = WIC.ServiceAgents.ServiceInstance.ParticipantServices.GetMaterial()
         Dim translator As New DataSetTranslator
         Dim stringReader As StringReader
         Dim MaterialDA As dsMaterial
@@ -679,7 +679,7 @@ Public Class frmMaterials
 
     End Sub
     Private Function GetMaterialContact() As dsMaterialContact
-        Dim xmlString As String = ServiceInstance.ParticipantServices.GetMaterialContact()
+        Dim xmlString As String = WIC.ServiceAgents.ServiceInstance.ParticipantServices.GetMaterialContact()
         Dim translator As New DataSetTranslator
         Dim stringReader As StringReader
         Dim MaterialContactDs As dsMaterialContact
@@ -889,7 +889,7 @@ Public Class frmMaterials
         Try
             'must merge the typed dataset into a normal dataset because of serialization issue
             tempDatasetWrapper.Merge(MaterialDataset)
-            savedMaterialDS.Merge(ServiceInstance.ParticipantServices.SaveMaterial(tempDatasetWrapper))
+            savedMaterialDS.Merge(WIC.ServiceAgents.ServiceInstance.ParticipantServices.SaveMaterial(tempDatasetWrapper))
         Catch ex As Exception
             Throw ex
         End Try

@@ -191,7 +191,7 @@ Public Class frmRiskFactors
 
                         translator.toXML(mSelectedRiskFactorReference, txmlString)
 
-                        txmlString = ServiceInstance.ParticipantServices.DeleteRiskFactorReference(txmlString)
+                        txmlString = WIC.ServiceAgents.ServiceInstance.ParticipantServices.DeleteRiskFactorReference(txmlString)
 
                         ' Only an empty reply counts as a successful delete. Any other reply
                         ' leaves the local list and the grid unchanged.
@@ -424,7 +424,7 @@ Public Class frmRiskFactors
 
         Dim translator As New Translator
 
-        txmlString = ServiceInstance.ParticipantServices.GetAgeCategories()
+        txmlString = WIC.ServiceAgents.ServiceInstance.ParticipantServices.GetAgeCategories()
 
         translator.fromXML(txmlString, CType(mAgeCategories, BusinessObjectCollection))
 

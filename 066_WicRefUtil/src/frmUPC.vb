@@ -162,7 +162,7 @@ Partial Public Class frmUPC
 
             ' Loaded only when adding, because the subcategory handler that reads it acts only in
             ' Add mode.
-            Dim value As String = ServiceInstance.FoodInstrumentServices().GetMARCalculationMethods(False)
+            Dim value As String = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().GetMARCalculationMethods(False)
             Dim translator As New DataSetTranslator()
             translator.CheckForException(value)
             ' Convert text to stream
@@ -288,7 +288,7 @@ Partial Public Class frmUPC
         Dim loader As DRALENIA.BPDS.DataAccess.Translator
         Dim filters As DRALENIA.BPDS.DataAccess.Filters
 
-        Dim results As String = ServiceInstance.FoodInstrumentServices().GetFoodDistributionItems()
+        Dim results As String = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().GetFoodDistributionItems()
         loader = New DRALENIA.BPDS.DataAccess.Translator
         loader.fromXML(results, CType(mFoodDistributionItems, DRALENIA.BPDS.BusinessObjectCollection))
 

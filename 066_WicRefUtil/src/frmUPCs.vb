@@ -185,7 +185,7 @@ Public Class frmUPCs
             .ValueMember = "ExternalID"
             .DisplayMember = "Description"
             .SelectedIndex = 0
-            .SelectionMode = SelectionMode.MultiSimple
+            .SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
         End With
 
     End Sub
@@ -443,7 +443,7 @@ Public Class frmUPCs
 
         'get data from database
         Dim dsTranslator As New DataSetTranslator()
-        xml = ServiceInstance.FoodInstrumentServices().LoadNationalUPCFile()
+        xml = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().LoadNationalUPCFile()
         dsTranslator.CheckForException(xml)
         sr = New StringReader(xml)
         'populate a dataset
@@ -506,14 +506,14 @@ Public Class frmUPCs
                         'write the first object to xml string
                         xmlTranslator.toXML(f.UPCs(0), xmlOut)
                         'saves the add data to string output to xml response
-                        Dim xmlResponse As String = ServiceInstance.FoodInstrumentServices().SaveUPC(xmlOut)
+                        Dim xmlResponse As String = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().SaveUPC(xmlOut)
                         ' The reply is read back into the same object, so the MAR rows below use
                         ' the values as saved.
                         xmlTranslator.fromXML(xmlResponse, f.UPCs(0))
 
                         'calls peer group service
                         Dim peerGroupList As New PeerGroups
-                        xmlTranslator.fromXML(ServiceInstance.VendorServices().GetPeerGroups(), peerGroupList)
+                        xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.VendorServices().GetPeerGroups(), peerGroupList)
 
                         Dim mars As New EBTMAR(New dsEBTMAR)
                         ' One MAR row is written per peer group, each starting at InitialMarValue
@@ -528,7 +528,7 @@ Public Class frmUPCs
                         Dim dsystem As Object = mars.DataSet
                         Dim dst As New DataSetTranslator
                         dst.WriteXMLResponse(dsystem, xmlResponse2, "", "")
-                        ServiceInstance.VendorServices().SaveNewMARs(xmlResponse2, False)
+                        WIC.ServiceAgents.ServiceInstance.VendorServices().SaveNewMARs(xmlResponse2, False)
                         ' The code is padded again so the new row matches the rows already in both
                         ' local tables.
                         f.UPCs(0).UpcCd = Utilities.LPadUPC(f.UPCs(0).UpcCd)
@@ -712,7 +712,7 @@ Public Class frmUPCs
                             Dim upcObject As UPC = frmUpcChild.UPCs(0)
 
                             Dim updatedUPCs As New UPCs()
-                            xmlResponse = ServiceInstance.FoodInstrumentServices().UpdateMultipleUpc(upcCodes, upcObject.UnitOfMeasureCd, _
+                            xmlResponse = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().UpdateMultipleUpc(upcCodes, upcObject.UnitOfMeasureCd, _
                                          upcObject.UpcPackageSizeUnits, upcObject.Quantity, _
                                          upcObject.IsAllowable, _
                                          upcObject.StartDate, upcObject.EndDate, _
@@ -819,7 +819,7 @@ Public Class frmUPCs
                         Dim xmlIn As String = ""
                         Dim t As Translator = New Translator
                         t.toXML(f, xmlIn)
-                        xmlResult = ServiceInstance.FoodInstrumentServices().DeleteUPC(xmlIn)
+                        xmlResult = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().DeleteUPC(xmlIn)
 
                         ' The delete reply carries UPCINUSE or UPCSURVEYED when the server refused
                         ' the delete. Local rows are removed only when neither marker is found
@@ -1131,7 +1131,7 @@ Public Class frmUPCs
 
                 Dim outcomeMessages As String = String.Empty
                 Dim xml As String = ""
-                xml = ServiceInstance.FoodInstrumentServices().TransmitCatSubcatFile()
+                xml = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().TransmitCatSubcatFile()
                 Dim dsTranslator As New DataSetTranslator()
                 dsTranslator.CheckForException(xml)
                 Dim sr As New StringReader(xml)
@@ -1148,7 +1148,7 @@ Public Class frmUPCs
                 ' The UPC file is sent even when the Cat/Subcat file reported errors. Errors are
                 ' shown per file, and successes are combined into one message. An exception from
                 ' either call ends the sequence.
-                xml = ServiceInstance.FoodInstrumentServices().TransmitAPLFile()
+                xml = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().TransmitAPLFile()
                 dsTranslator.CheckForException(xml)
                 sr = New StringReader(xml)
                 ds = New Ralrivel.PrineTix.dsQUALATIATransactionOutcome

@@ -224,7 +224,7 @@ Public Class frmUpdateAgeCategory
 			Dim translator As New Translator
 			translator.toXML(mSelectedAgeCategory, response)
 
-			response = ServiceInstance.ParticipantServices().SaveAgeCategory(response)
+			response = WIC.ServiceAgents.ServiceInstance.ParticipantServices().SaveAgeCategory(response)
 			' A reply containing the age category key name is treated as a duplicate.
 			' DialogResult stays unset, so the dialog remains open for another id.
 			If response.IndexOf("PK_AGECATEGORY") > 0 Then

@@ -223,13 +223,13 @@ Partial Public Class frmUpdateFoodDistributionItem
                 ' EBT category and subcategory are required only while their combos are enabled
                 ' and the base category is not Milk. Combos locked by issuance or inactivity are
                 ' skipped.
-                If (((cboEbtCategory.Enabled And cboEbtCategory.SelectedIndex = -1) AndAlso (Not cboBaseFoodCategory.SelectedValue = BaseFoodCategory.Milk))) Then
+                If (((cboEbtCategory.Enabled And cboEbtCategory.SelectedIndex = -1) AndAlso (Not cboBaseFoodCategory.SelectedValue = Enums.BaseFoodCategory.Milk))) Then
                     'EBT Category must be selected.
                     mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Info, _
                         mResourceManager.GetString(10041D). _
                         Replace("{Control Label}", lblEbtCat.Text), "", CStr(cboEbtCategory.Tag))
                 End If
-                If ((cboEbtSubcategory.Enabled And cboEbtSubcategory.SelectedIndex = -1) AndAlso (Not cboBaseFoodCategory.SelectedValue = BaseFoodCategory.Milk)) Then
+                If ((cboEbtSubcategory.Enabled And cboEbtSubcategory.SelectedIndex = -1) AndAlso (Not cboBaseFoodCategory.SelectedValue = Enums.BaseFoodCategory.Milk)) Then
                     'EBT Subcategory must be selected.
                     mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Info, _
                         mResourceManager.GetString(10041D). _
@@ -523,7 +523,7 @@ Partial Public Class frmUpdateFoodDistributionItem
             Dim selectedFoodItem As FoodItem = Me.GetFoodItemFromDistributionItem(mSelectedFoodDistributionItem.DistributionItemId)
 
             'if the base food category is formula and there is an associated food item
-            If (mSelectedFoodDistributionItem.BaseFoodCategoryId = BaseFoodCategory.Formula) AndAlso (Not selectedFoodItem Is Nothing) Then
+            If (mSelectedFoodDistributionItem.BaseFoodCategoryId = Enums.BaseFoodCategory.Formula) AndAlso (Not selectedFoodItem Is Nothing) Then
 
                 'enable controls
                 Me.ToggleCheckBoxControls(True)
@@ -899,7 +899,7 @@ Partial Public Class frmUpdateFoodDistributionItem
         ' options untouched. Formula enables both shipment and redemption options; any other
         ' category clears and disables them.
         If TypeOf Me.cboBaseFoodCategory.SelectedValue Is String Then
-            If Me.cboBaseFoodCategory.SelectedValue = BaseFoodCategory.Formula Then
+            If Me.cboBaseFoodCategory.SelectedValue = Enums.BaseFoodCategory.Formula Then
                 ToggleCheckBoxControls(True)
             Else
                 ToggleCheckBoxControls(False)

@@ -214,7 +214,7 @@ Public Class frmUpdateLegalMunicipality
             mSelectedLegalMunicipality.Name = txtName.Text.Trim
             mSelectedLegalMunicipality.AltitudeId = CStr(cboAltitude.SelectedValue)
             objTranslator.toXML(mSelectedLegalMunicipality, detachedLegalMunicipality)
-            detachedLegalMunicipality = ServiceInstance.SystemServices().SaveLegalMunicipality(detachedLegalMunicipality)
+            detachedLegalMunicipality = WIC.ServiceAgents.ServiceInstance.SystemServices().SaveLegalMunicipality(detachedLegalMunicipality)
             ' The service returns a string; when it contains the primary-key constraint name the
             ' ID is taken to exist already, and DialogResult stays unset so the dialog remains
             ' open for a different ID.

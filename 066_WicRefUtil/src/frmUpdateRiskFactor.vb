@@ -286,7 +286,7 @@ Public Class frmUpdateRiskFactor
             If lFilters.Count > 0 Then
                 lAgeCategories = mAgeCategories.Search(lFilters)
             Else
-                lAgeCategories = CType(mAgeCategories.Copy, AgeCategories)
+                lAgeCategories = CType(modBusinessObjectCollection.Copy(mAgeCategories), AgeCategories)
             End If
             lAgeCategories.Sort("SortValue", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
             cboAgeCategory.DataSource = lAgeCategories
@@ -584,7 +584,7 @@ Public Class frmUpdateRiskFactor
             lXlt.toXML(mSelectedRiskFactorReference, lRiskFactorReferenceXml)
 
             ' save the mSelectedRiskFactorReference
-            lRiskFactorReferenceXml = ServiceInstance.ParticipantServices.SaveRiskFactorReference(lRiskFactorReferenceXml)
+            lRiskFactorReferenceXml = WIC.ServiceAgents.ServiceInstance.ParticipantServices.SaveRiskFactorReference(lRiskFactorReferenceXml)
 
             ' converting the updated data from Xml format to .net object 
             ' so that the data can be immediately used on adds/updates

@@ -1,6 +1,5 @@
 #Region " Usings "
 
-Imports wic = WIC
 Imports System.Text.RegularExpressions
 Imports WIC.Windows.Common
 #End Region
@@ -19,7 +18,7 @@ Public Class frmViolationClassification
     Private mUtil As wic.Common.Utilities
     Private mViolationClassificationId As String
     Private mViolationclassificationIds As Collection
-    Private mdsViolationClassification As wic.Vendor.dsViolationClassification
+    Private mdsViolationClassification As wic.Utilities.dsViolationClassification
     Private Const FormTitleAddMode As String = "Add Violation Classification"
     Private Const FormTitleEditMode As String = "Edit Violation Classification"
     Private Const FormTitleViewMode As String = "Violation Classifications"
@@ -63,11 +62,11 @@ Public Class frmViolationClassification
         End Set
     End Property
 
-    Public Property DataSet() As wic.Vendor.dsViolationClassification
+    Public Property DataSet() As wic.Utilities.dsViolationClassification
         Get
             Return Me.mdsViolationClassification
         End Get
-        Set(ByVal Value As wic.Vendor.dsViolationClassification)
+        Set(ByVal Value As wic.Utilities.dsViolationClassification)
             Me.mdsViolationClassification = Value
         End Set
     End Property
@@ -107,9 +106,9 @@ Public Class frmViolationClassification
             Me.rb2ndOccurrenceFineAmount.Checked = True
             Me.rb3rdOccurrenceFineAmount.Checked = True
         ElseIf FormMode = FormModeTypeEnum.Edit Or FormMode = FormModeTypeEnum.View Then
-            Dim dsViolationClassification As New wic.Vendor.dsViolationClassification
+            Dim dsViolationClassification As New wic.Utilities.dsViolationClassification
             Dim objtranslator As New DRALENIA.BPDS.DataAccess.Translator
-            Dim drViolationClassificationRow As wic.Vendor.dsViolationClassification.dtViolationClassificationRow
+            Dim drViolationClassificationRow As wic.Utilities.dsViolationClassification.dtViolationClassificationRow
             ' ViolationClassification must be set before Load in Edit and View mode. In VB,
             ' Nothing compares equal to String.Empty, so an unset ID also throws here.
             If mViolationClassificationId = String.Empty Then
@@ -122,7 +121,7 @@ Public Class frmViolationClassification
 
             ' An empty result has no row 0, so the indexer throws. Load then reports it
             ' through HandleException.
-            drViolationClassificationRow = CType(dsViolationClassification.dtViolationClassification.Rows(0), wic.Vendor.dsViolationClassification.dtViolationClassificationRow)
+            drViolationClassificationRow = CType(dsViolationClassification.dtViolationClassification.Rows(0), wic.Utilities.dsViolationClassification.dtViolationClassificationRow)
 
             Me.txtViolationClassification.Text = drViolationClassificationRow.violationClassification.ToString
             Me.txtDescription.Text = drViolationClassificationRow.Description.ToString
@@ -131,27 +130,27 @@ Public Class frmViolationClassification
             ' and a zero fine. Disqualification Length is selected only for a zero fine with a
             ' nonzero length. The radio handlers zero the unused field, which keeps this rule
             ' consistent with what is saved.
-            If drViolationClassificationRow.FirstOccurrenceFineAmount > 0 Or drViolationClassificationRow.FirstOccurrenceDisqLength = 0 Then
-                ucc1stOccurrenceFineAmount.Value = drViolationClassificationRow.FirstOccurrenceFineAmount
+            If drViolationClassificationRow.FirstOccuranceFineAmount > 0 Or drViolationClassificationRow.FirstOccuranceDisqLength = 0 Then
+                ucc1stOccurrenceFineAmount.Value = drViolationClassificationRow.FirstOccuranceFineAmount
                 rb1stOccurrenceFineAmount.Checked = True
             Else
-                txt1stOccurrenceDisqlength.Text = CType(drViolationClassificationRow.FirstOccurrenceDisqLength, String)
+                txt1stOccurrenceDisqlength.Text = CType(drViolationClassificationRow.FirstOccuranceDisqLength, String)
                 rb1stOccurrenceDisqLength.Checked = True
             End If
             Me.txtSubsequentPeriod.Text = CType(drViolationClassificationRow.SubsequentPeriod, String)
-            If drViolationClassificationRow.SecondOccurrenceFineAmount > 0 Or drViolationClassificationRow.SecondOccurrenceDisqLength = 0 Then
-                ucc2ndOccurrenceFineAmount.Value = drViolationClassificationRow.SecondOccurrenceFineAmount
+            If drViolationClassificationRow.SecondOccuranceFineAmount > 0 Or drViolationClassificationRow.SecondOccuranceDisqLength = 0 Then
+                ucc2ndOccurrenceFineAmount.Value = drViolationClassificationRow.SecondOccuranceFineAmount
                 rb2ndOccurrenceFineAmount.Checked = True
             Else
                 rb2ndOccurrenceDisqLength.Checked = True
-                txt2ndOccurrenceDisqlength.Text = CType(drViolationClassificationRow.SecondOccurrenceDisqLength, String)
+                txt2ndOccurrenceDisqlength.Text = CType(drViolationClassificationRow.SecondOccuranceDisqLength, String)
 
             End If
-            If drViolationClassificationRow.ThirdOccurrenceFineAmount > 0 Or drViolationClassificationRow.ThirdOccurrenceDisqLength = 0 Then
-                ucc3rdOccurrenceFineAmount.Value = drViolationClassificationRow.ThirdOccurrenceFineAmount
+            If drViolationClassificationRow.ThirdOccuranceFineAmount > 0 Or drViolationClassificationRow.ThirdOccuranceDisqLength = 0 Then
+                ucc3rdOccurrenceFineAmount.Value = drViolationClassificationRow.ThirdOccuranceFineAmount
                 rb3rdOccurrenceFineAmount.Checked = True
             Else
-                txt3rdOccurrenceDisqlength.Text = CType(drViolationClassificationRow.ThirdOccurrenceDisqLength, String)
+                txt3rdOccurrenceDisqlength.Text = CType(drViolationClassificationRow.ThirdOccuranceDisqLength, String)
                 rb3rdOccurrenceDisqLength.Checked = True
             End If
             If FormMode = FormModeTypeEnum.Edit Then
@@ -374,8 +373,8 @@ Public Class frmViolationClassification
             ' The dialog stays open because DialogResult is left unset.
             Verify()
 
-            Dim dsViolationClassification As New wic.Vendor.dsViolationClassification
-            Dim drViolationClassificationRow As wic.Vendor.dsViolationClassification.dtViolationClassificationRow = dsViolationClassification.dtViolationClassification.NewdtViolationClassificationRow
+            Dim dsViolationClassification As New wic.Utilities.dsViolationClassification
+            Dim drViolationClassificationRow As wic.Utilities.dsViolationClassification.dtViolationClassificationRow = dsViolationClassification.dtViolationClassification.NewdtViolationClassificationRow
 
             With drViolationClassificationRow
                 .violationClassification = Me.txtViolationClassification.Text.Trim
@@ -383,16 +382,16 @@ Public Class frmViolationClassification
                 ' Both the fine and the disqualification length are written for every
                 ' occurrence. This depends on the radio handlers having set the unselected one
                 ' to zero, so both conversions always have a value.
-                .FirstOccurrenceFineAmount = CType(Me.ucc1stOccurrenceFineAmount.Value, Double)
+                .FirstOccuranceFineAmount = CType(Me.ucc1stOccurrenceFineAmount.Value, Double)
                 ' The "nnn" mask and MaxValue 999 keep this within Int16.
-                .FirstOccurrenceDisqLength = CType(Me.txt1stOccurrenceDisqlength.Text.Trim, Int16)
+                .FirstOccuranceDisqLength = CType(Me.txt1stOccurrenceDisqlength.Text.Trim, Int16)
                 ' MaxLength 2 and the digit-only KeyPress filter limit this to 99, which fits
                 ' Int16.
                 .SubsequentPeriod = CType(Me.txtSubsequentPeriod.Text.Trim, Int16)
-                .SecondOccurrenceFineAmount = CType(Me.ucc2ndOccurrenceFineAmount.Value, Double)
-                .SecondOccurrenceDisqLength = CType(Me.txt2ndOccurrenceDisqlength.Text.Trim, Int16)
-                .ThirdOccurrenceFineAmount = CType(Me.ucc3rdOccurrenceFineAmount.Value, Double)
-                .ThirdOccurrenceDisqLength = CType(Me.txt3rdOccurrenceDisqlength.Text.Trim, Int16)
+                .SecondOccuranceFineAmount = CType(Me.ucc2ndOccurrenceFineAmount.Value, Double)
+                .SecondOccuranceDisqLength = CType(Me.txt2ndOccurrenceDisqlength.Text.Trim, Int16)
+                .ThirdOccuranceFineAmount = CType(Me.ucc3rdOccurrenceFineAmount.Value, Double)
+                .ThirdOccuranceDisqLength = CType(Me.txt3rdOccurrenceDisqlength.Text.Trim, Int16)
                 ' View mode sets no flag. The OK button is hidden in that mode.
                 If Me.FormMode = FormModeTypeEnum.Add Then
                     .Flag = "I"

@@ -548,7 +548,7 @@ Public Class frmViolationTypes
 
         Dim sr As New StringReader(sXml)
 
-        dsClassification = New WIC.Vendor.dsViolationClassification
+        dsClassification = New WIC.Utilities.dsViolationClassification
         dsClassification.ReadXml(sr)
         Return dsClassification
 

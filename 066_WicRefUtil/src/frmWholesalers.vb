@@ -174,7 +174,7 @@ Public Class frmWholesalers
 
             mWholesalers.Clear()
             ' Clearing first keeps a repeated load from adding to the entries already held.
-            aXFerString = ServiceAgents.ServiceInstance.VendorServices().GetWholesalers(0)
+            aXFerString = WIC.ServiceAgents.ServiceInstance.VendorServices().GetWholesalers(0)
             'Translate the string to the business object collection
             aTranslator.fromXML(aXFerString, CType(mWholesalers, Object))
             Dim localWholesalersToRemoveList As New System.Collections.Generic.List(Of Wholesaler)
@@ -331,7 +331,7 @@ Public Class frmWholesalers
                     If MsgBox("Do you want to delete this Wholesaler?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, AllAlertFormTitle) = MsgBoxResult.Yes Then
                         xferString = ""
                         aTranslator.toXML(Me.mWholesaler, xferString)
-                        xferString = ServiceAgents.ServiceInstance.VendorServices().DeleteWholesaler(xferString)
+                        xferString = WIC.ServiceAgents.ServiceInstance.VendorServices().DeleteWholesaler(xferString)
                         ' An empty reply from the service means the delete went through. Any other
                         ' reply is treated as a refusal and reported as a warning instead of
                         ' removing the row.

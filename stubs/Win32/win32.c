@@ -239,3 +239,10 @@ int FormatMessage(int flags, void *source, int message_id, int language_id, char
     snprintf(buffer, (size_t)size, "%s", strerror(message_id));
     return (int)strlen(buffer);
 }
+
+/* At exit the process's handles close, as Windows closes them, so its mappings go with it. */
+__attribute__((destructor)) static void close_all_handles(void) {
+    int i;
+    for (i = 0; i < MAX_HANDLES; i++)
+        if (handles[i].used && !handles[i].is_mutex && handles[i].creator) shm_unlink(handles[i].name);
+}

@@ -54,5 +54,6 @@ Namespace Settings
         Main = Report
         Primary = Report
         LaserDuplex = Document
+        StandardTractor = Check
     End Enum
 End Namespace

@@ -86,6 +86,10 @@ Public Enum CallingModuleTypeEnum
     ResourceSchedule = cmtClinic
     Clinic = cmtClinic
     Schedules = cmtClinic
+    ScheduleJobAdmin = cmtAA
+    ScheduleJobAdminApp = cmtAA
+    Troubleshooting = cmtAA
+    AdminReportsViewLog = cmtAA
 End Enum
 
 <Serializable()> _

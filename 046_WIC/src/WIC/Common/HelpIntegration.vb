@@ -165,6 +165,18 @@ Public Class HelpIntegration
         WICNet = ParticipantList
         Diagnostics = ParticipantList
         NonWicWomanList = WicOutreachLoanerProgram
+        REFUTIL = ReferenceUtility
+        WicRefUtil = ReferenceUtility
+        RefTool = ReferenceUtility
+        WicReferenceDataDistributor = ReferenceUtility
+        WICMasterFile = ReferenceUtility
+        WicFoodInstrumentMod = ReferenceUtility
+        WicForms = ReferenceUtility
+        WicSecurity = SystemAdministration
+        DSR = DirectDistribution
+        PrintShopVendor = VendorList
+        Action = VendorList
+        VendorFolder = VendorList
     End Enum
 
     ''' <summary>
@@ -306,6 +318,9 @@ Public Class HelpIntegration
         WICFolder = Clinic
         MIMETOClinicFolder = Clinic
         InventoryReceipt = Clinic
+        ItemPackageMod = Any
+        [Single] = Any
+        CheckOutWizard = CheckOut
     End Enum
 
 #End Region

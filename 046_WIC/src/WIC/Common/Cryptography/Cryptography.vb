@@ -45,6 +45,7 @@ Namespace WIC.Common.Cryptography
             SHA512Managed = 4
             SHA1 = SHA1Managed
             SHA512 = SHA512Managed
+            [Default] = SHA512Managed
         End Enum
 
         Public Shared Function GetHashEngine(algorithm As HashEngine) As HashAlgorithm

@@ -58,5 +58,12 @@ Public Enum FormModeTypeEnum
     DeleteOnly = fmtView
     ReadWrite = fmtAdd
     [New] = fmtAdd
+    ADDITION_MODE = fmtAdd
+    CHANGE_MODE_PROSPECTIVE = fmtEdit
+    CHANGE_MODE_RETROACTIVE = fmtView
+    UPDATE_MODE = fmtEdit
+    EDIT_MODE = fmtEdit
+    Manage = fmtEdit
+    Write = fmtEdit
 End Enum
 End Namespace

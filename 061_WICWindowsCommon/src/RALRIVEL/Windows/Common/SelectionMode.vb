@@ -47,5 +47,13 @@ Public Enum SelectionMode
     MultiSimple = MultiSelect
     ExtendedMultiSelect = MultiSelect
     One = SingleSelect
+    Client = SingleSelect
+    NormalSelection = SingleSelect
+    RequiresSelectionToEdit = SingleSelect
+    FirstColumn = SingleSelect
+    SelectOne = SingleSelect
+    MakeSelection = SingleSelect
+    Off = SingleSelect
+    ExtActiveCell = SingleSelect
 End Enum
 End Namespace
