@@ -8,7 +8,7 @@ Public Class MultiSelectDataGrid
     ''' <summary>
     ''' Forces multi select each time the layout initializes.
     ''' </summary>
-    Private Shadows Sub InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles Me.InitializeLayout
+    Private Shadows Sub MultiSelectDataGrid_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles Me.InitializeLayout
 
 
         MyBase.SelectionMode = SelectionMode.MultiSelect
@@ -24,7 +24,7 @@ Public Class MultiSelectDataGrid
     ''' Clicking a row outside the tracked selection replaces the whole selection with that row,
     ''' even in multi select. The mode is reset to multi select after every mouse up.
     ''' </summary>
-    Private Shadows Sub MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Shadows Sub MultiSelectDataGrid_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         If Me.ActiveRow IsNot Nothing AndAlso Not Me.mSelectedGridItems.Contains(Me.ActiveRow.Index) Then
             Me.mSelectedGridItems.Clear()
             Me.mSelectedGridItems.Add(Me.ActiveRow.Index)

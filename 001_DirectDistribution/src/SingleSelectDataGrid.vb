@@ -7,7 +7,7 @@ Public Class SingleSelectDataGrid
     ''' <summary>
     ''' Forces single select each time the layout initializes.
     ''' </summary>
-    Private Shadows Sub InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles Me.InitializeLayout
+    Private Shadows Sub SingleSelectDataGrid_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles Me.InitializeLayout
         MyBase.SelectionMode = SelectionMode.SingleSelect
     End Sub
 
@@ -15,7 +15,7 @@ Public Class SingleSelectDataGrid
     ''' Clicking a row outside the tracked selection makes it the only selected row. The mode is
     ''' reset to single select after every mouse up.
     ''' </summary>
-    Private Shadows Sub MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Shadows Sub SingleSelectDataGrid_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         If Me.ActiveRow IsNot Nothing AndAlso Not Me.mSelectedGridItems.Contains(Me.ActiveRow.Index) Then
             Me.mSelectedGridItems.Clear()
             Me.mSelectedGridItems.Add(Me.ActiveRow.Index)

@@ -58,7 +58,7 @@ Public Class SmartDataGrid
 #End Region
 
 #Region "Overriden methods/events"
-    Private Sub InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles Me.InitializeLayout
+    Private Sub SmartDataGrid_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles Me.InitializeLayout
 
         Me.DisplayLayout.Bands(sender).Override.ExpansionIndicator = False
         ' Extended select is set once on the layout-wide override, so every band gets it.
@@ -73,7 +73,7 @@ Public Class SmartDataGrid
     ''' A click that hits no row does nothing. In single select, clicking a new row clears the list
     ''' first. For example, {2} then clicking row 5 gives {5}, and clicking 5 again gives {}.
     ''' </summary>
-    Private Sub MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Sub SmartDataGrid_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         ' Figure out which row is being selected
         Dim point As Point = New Point(e.X, e.Y)
 
@@ -103,11 +103,11 @@ Public Class SmartDataGrid
     ''' <summary>
     ''' A double click clears both the tracked list and the grid's own selection.
     ''' </summary>
-    Private Sub DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
+    Private Sub SmartDataGrid_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
         Me.ResetSelections()
     End Sub
 
-    Private Sub DisplayInitialized(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DisplayInitialized
+    Private Sub SmartDataGrid_DisplayInitialized(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DisplayInitialized
         DisplayColumns()
     End Sub
 
@@ -125,7 +125,7 @@ Public Class SmartDataGrid
     ''' The index comes from the "&lt;DataMember&gt;RowIndexKey" cell, for example
     ''' "ItemsRowIndexKey". Without that column, the row's selection is left untouched.
     ''' </summary>
-    Private Sub PaintRow(ByVal e As System.Windows.Forms.PaintEventArgs, ByVal p As System.Drawing.Point, ByVal row As Infragistics.Win.UltraWinGrid.UltraGridRow) Handles Me.PaintRow
+    Private Sub SmartDataGrid_PaintRow(ByVal e As System.Windows.Forms.PaintEventArgs, ByVal p As System.Drawing.Point, ByVal row As Infragistics.Win.UltraWinGrid.UltraGridRow) Handles Me.PaintRow
         Dim rowIndex As Int32 = row.ListIndex
 
         Dim keyName As String = Me.DataMember + "RowIndexKey"

@@ -126,7 +126,7 @@ Public Class StartUp
             ' mLogEntryId stays 0 unless the entry was logged, so an exit is logged only for a
             ' logged visit.
             If mLogEntryId > 0 Then
-                ServiceInstance.SecurityServices.LogSystemExit(mLogEntryId)
+                WIC.ServiceAgents.ServiceInstance.SecurityServices.LogSystemExit(mLogEntryId)
             End If
 
         End Try
@@ -157,7 +157,7 @@ Public Class StartUp
         t.toXML(logEntryItem, logEntryItemString)
 
         Dim xmlResult As String = ""
-        xmlResult = ServiceInstance.SecurityServices.LogSystemEntry(logEntryItemString)
+        xmlResult = WIC.ServiceAgents.ServiceInstance.SecurityServices.LogSystemEntry(logEntryItemString)
         t = New Translator
         Dim sLogEntryID As String = ""
         t.fromXML(xmlResult, sLogEntryID)

@@ -13,7 +13,7 @@ Imports WIC.Windows.Common
 Public Class frmGenerateReports
 
     Private mResourceManager As WIC.Common.ResourceManager
-    Private mApplicationMode As WIC.Windows.Participant.ApplicationMode
+    Private mApplicationMode As WIC.Common.Utilities.ApplicationModeType
     ''' <summary>
     ''' These read the current staff member while the form is being built, so someone must already
     ''' be logged in before the form is created. The values then stay fixed for the life of the

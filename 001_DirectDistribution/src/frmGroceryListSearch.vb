@@ -515,7 +515,7 @@ Public Class frmGroceryListSearch
 
             ' All six fields are always sent. Only the active mode's fields carry text,
             ' because the radio handlers clear the boxes they disable.
-            xmlData = ServiceInstance.DirectDistributionServices().Search(umeHouseholdId.Text, umeGroceryListID.Text, umeStateWicID.Text, txtLastName.Text, txtFirstName.Text, txtMI.Text)
+            xmlData = WIC.ServiceAgents.ServiceInstance.DirectDistributionServices().Search(umeHouseholdId.Text, umeGroceryListID.Text, umeStateWicID.Text, txtLastName.Text, txtFirstName.Text, txtMI.Text)
             tran.fromXML(xmlData, mGroceryLists)
             tran = Nothing
 

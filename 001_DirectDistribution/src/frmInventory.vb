@@ -139,7 +139,7 @@ Public Class frmInventory
 
             'Set the data source from a method in the mInventory object to create a datatable
             'with columns in the order desired.
-            dgInventory.DataSource = CType(mInventory.CVBInventoryByBatch, System.Data.DataTable)
+            dgInventory.DataSource = mInventory.CVBInventoryByBatch
 
             'Now add the permissions code.
             appMgr = New ApplicationManager()
@@ -180,7 +180,7 @@ Public Class frmInventory
 
             'Save the inventory adjustments
             mInventory.Dataset = CType(mInventoryManager.SaveInventory(mInventory.Dataset), WIC.DirectDistribution.dsInventory)
-            dgInventory.DataSource = CType(mInventory.CVBInventoryByBatch, System.Data.DataTable)
+            dgInventory.DataSource = mInventory.CVBInventoryByBatch
         End If
 
     End Sub
@@ -204,7 +204,7 @@ Public Class frmInventory
 
             If result = DialogResult.OK Then
                 mInventory = editDialog.Inventory
-                dgInventory.DataSource = CType(mInventory.CVBInventoryByBatch, System.Data.DataTable)
+                dgInventory.DataSource = mInventory.CVBInventoryByBatch
             End If
         Else
             MsgBox("No editable receivables found!", MsgBoxStyle.OkOnly, "Edit Receivables")

@@ -242,4 +242,6 @@ Public Enum ApplicationTypeEnum
     atParticipantListState = 1
     atSessionState = 2
     WicShell = atDataSyncState
+    ParticipantList = atParticipantListState
+    LoggedInStaffMember = atSessionState
 End Enum

@@ -122,7 +122,7 @@ Public Class Startup
             Try
                 ' the user has logged on and logged a system entry so remove it
                 If mLogEntryId <> 0 Then
-                    ServiceInstance.SecurityServices.LogSystemExit(mLogEntryId)
+                    WIC.ServiceAgents.ServiceInstance.SecurityServices.LogSystemExit(mLogEntryId)
                 End If
 
             Catch ex As Exception
@@ -221,7 +221,7 @@ Public Class Startup
 
         Dim results As String = ""
         Dim entryId As String = ""
-        results = ServiceInstance.SecurityServices.LogSystemEntry(f)
+        results = WIC.ServiceAgents.ServiceInstance.SecurityServices.LogSystemEntry(f)
 
         trans = New Translator
         trans.fromXML(results, entryId)

@@ -182,7 +182,7 @@ Public Class frmAccessLog
         Dim XMLString As String
 
         Try
-            XMLString = ServiceInstance.SecurityServices.GetUserProfiles()
+            XMLString = WIC.ServiceAgents.ServiceInstance.SecurityServices.GetUserProfiles()
 
             xlator.fromXML(XMLString, Users)
 
@@ -290,7 +290,7 @@ Public Class frmAccessLog
             End If
 
             ' An empty mUserId is what requests every user, as set when All is checked.
-            xmlString = ServiceInstance.SecurityServices.GetAccessLogItems(mUserId, startDate, endDate)
+            xmlString = WIC.ServiceAgents.ServiceInstance.SecurityServices.GetAccessLogItems(mUserId, startDate, endDate)
 
             ' The service signals an oversized result with a text that starts with
             ' "ExceedsRecordCount" and carries the row count after the first "-". For example,

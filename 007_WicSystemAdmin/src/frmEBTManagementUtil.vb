@@ -192,7 +192,7 @@ Public Class frmEBTManagementUtil
         Try
             ' SelectedValue is the ExternalID of the chosen entry. After the exception check, the
             ' returned string is shown as the number itself.
-            xmlString = ServiceInstance.BatchProcessService.GetNxtSeqNum(CStr(cboSeqFileName.SelectedValue))
+            xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.GetNxtSeqNum(CStr(cboSeqFileName.SelectedValue))
             Dim dsTrans As New DataSetTranslator
             dsTrans.CheckForException(xmlString)
             nextSeqNum = xmlString
@@ -228,7 +228,7 @@ Public Class frmEBTManagementUtil
         Dim dsInfo As dsQUALATIAConnectionInfo
         Dim dsTrans As New DataSetTranslator
 
-        xmlString = ServiceInstance.BatchProcessService.GetEBTConnectionInfo()
+        xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.GetEBTConnectionInfo()
         dsTrans.CheckForException(xmlString)
         sr = New IO.StringReader(xmlString)
         dsInfo = New dsQUALATIAConnectionInfo
@@ -313,7 +313,7 @@ Public Class frmEBTManagementUtil
             End If
 
             Me.Cursor = Cursors.WaitCursor
-            xmlString = ServiceInstance.BatchProcessService.GetBatchTransactionData(CType(cboLogFileName.SelectedValue, String), CDate(cccStartDate.Value), CDate(cccEndDt.Value))
+            xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.GetBatchTransactionData(CType(cboLogFileName.SelectedValue, String), CDate(cccStartDate.Value), CDate(cccEndDt.Value))
             Me.Cursor = Cursors.Default
 
             dsTrans.CheckForException(xmlString)
@@ -368,9 +368,9 @@ Public Class frmEBTManagementUtil
             ' Index 0 is the first log type item; every other index reads the return file service
             ' data.
             If cboEBTLogType.SelectedIndex = 0 Then
-                xmlString = ServiceInstance.BatchProcessService.GetEBTEODLogData(dtEBTLogStartDt.Value, dtEBTLogEndDt.Value)
+                xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.GetEBTEODLogData(dtEBTLogStartDt.Value, dtEBTLogEndDt.Value)
             Else
-                xmlString = ServiceInstance.BatchProcessService.GetQUALATIAReturnFileServiceData(dtEBTLogStartDt.Value, dtEBTLogEndDt.Value)
+                xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.GetQUALATIAReturnFileServiceData(dtEBTLogStartDt.Value, dtEBTLogEndDt.Value)
             End If
             Me.Cursor = Cursors.Default
 
@@ -431,13 +431,13 @@ Public Class frmEBTManagementUtil
             ' benefits, 2 vendor activity, and any other index WIC activity.
             Select Case cboEBTDataFileName.SelectedIndex
                 Case 0
-                    xmlString = ServiceInstance.BatchProcessService.GetRedemptionData(CDate(dtEBTDataFileDate.Value))
+                    xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.GetRedemptionData(CDate(dtEBTDataFileDate.Value))
                 Case 1
-                    xmlString = ServiceInstance.BatchProcessService.GetExpiredBenefitsData(CDate(dtEBTDataFileDate.Value))
+                    xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.GetExpiredBenefitsData(CDate(dtEBTDataFileDate.Value))
                 Case 2
-                    xmlString = ServiceInstance.BatchProcessService.GetVendorActivityData(CDate(dtEBTDataFileDate.Value))
+                    xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.GetVendorActivityData(CDate(dtEBTDataFileDate.Value))
                 Case Else
-                    xmlString = ServiceInstance.BatchProcessService.GetWICActivityData(CDate(dtEBTDataFileDate.Value))
+                    xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.GetWICActivityData(CDate(dtEBTDataFileDate.Value))
             End Select
             Me.Cursor = Cursors.Default
             dsTrans.CheckForException(xmlString)
@@ -541,7 +541,7 @@ Public Class frmEBTManagementUtil
                 MsgBox("The New Sequence Number must be greater than or equal to 1." & vbNewLine & "Please enter a different New Sequence Number.", MsgBoxStyle.Exclamation, Me.Text)
             Else
                 Me.Cursor = Cursors.WaitCursor
-                xmlString = ServiceInstance.BatchProcessService.ResetSequenceNumber(CType(cboSeqFileName.SelectedValue, String), CLng(umeSeqNum.Value))
+                xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.ResetSequenceNumber(CType(cboSeqFileName.SelectedValue, String), CLng(umeSeqNum.Value))
                 Me.Cursor = Cursors.Default
                 Dim dsTrans As New DataSetTranslator
                 dsTrans.CheckForException(xmlString)
@@ -570,7 +570,7 @@ Public Class frmEBTManagementUtil
             xmlString = FromObjectToXML(connectionInfo.DataSet)
 
             Me.Cursor = Cursors.WaitCursor
-            xmlString = ServiceInstance.BatchProcessService.SaveEBTConnectionInfo(xmlString)
+            xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.SaveEBTConnectionInfo(xmlString)
             Me.Cursor = Cursors.Default
             Dim dsTrans As New DataSetTranslator
             dsTrans.CheckForException(xmlString)
@@ -595,7 +595,7 @@ Public Class frmEBTManagementUtil
             Dim xmlString As String
             Me.Cursor = Cursors.WaitCursor
             ' Both dates are passed as the picker values, including their time of day.
-            xmlString = ServiceInstance.BatchProcessService.PurgeEBTReturnFileServiceLog(dtPurgeLogStartDt.Value, dtPurgeLogEndDt.Value)
+            xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.PurgeEBTReturnFileServiceLog(dtPurgeLogStartDt.Value, dtPurgeLogEndDt.Value)
             Me.Cursor = Cursors.Default
             Dim dsTrans As New DataSetTranslator
             dsTrans.CheckForException(xmlString)
@@ -620,7 +620,7 @@ Public Class frmEBTManagementUtil
 
             Dim xmlString As String
             Me.Cursor = Cursors.WaitCursor
-            xmlString = ServiceInstance.BatchProcessService.RecoverBatchFile(CStr(cboRecoveryFileName.SelectedValue), CDate(cccFileDate.Value))
+            xmlString = WIC.ServiceAgents.ServiceInstance.BatchProcessService.RecoverBatchFile(CStr(cboRecoveryFileName.SelectedValue), CDate(cccFileDate.Value))
             Me.Cursor = Cursors.Default
             Dim dsTrans As New DataSetTranslator
             dsTrans.CheckForException(xmlString)

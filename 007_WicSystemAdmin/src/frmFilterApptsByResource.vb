@@ -77,7 +77,7 @@ Public Class frmFilterApptsByResource
         Dim objTranslator As New DRALENIA.BPDS.DataAccess.Translator
 
         Try
-            strResourcesName = ServiceInstance.CalendarServices.GetAppointmentResources(mAgencyId)
+            strResourcesName = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetAppointmentResources(mAgencyId)
             mAppointmentResources = New AppointmentResources
             objTranslator.fromXML(strResourcesName, mAppointmentResources)
         Catch ex As System.Exception
@@ -157,7 +157,7 @@ Public Class frmFilterApptsByResource
                 strDgAppointmentResources = String.Empty
                 ' Only the one changed resource is serialised and saved.
                 objTranslator.toXML(objAppointmentResource, strDgAppointmentResources)
-                strDgAppointmentResources = ServiceInstance.CalendarServices.SaveAppointmentResource(strDgAppointmentResources)
+                strDgAppointmentResources = WIC.ServiceAgents.ServiceInstance.CalendarServices.SaveAppointmentResource(strDgAppointmentResources)
 
                 ' Unbind, reload from the service and rebind so the grid shows the stored state.
                 ' The new BindingContext starts a fresh currency manager.

@@ -66,6 +66,7 @@ Partial Public Class CheckProcess
         ' Dairy-only issuance: check quantities keep their column position (see CheckDocument).
         eDairy
         PreviousEbtCards = EBT
+        EBT_CVV = EBT
     End Enum
 
 #End Region

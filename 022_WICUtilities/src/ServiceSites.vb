@@ -5,12 +5,15 @@ Public Class ServiceSites
 
 #Region " Item "
 
-  Default Public Overloads ReadOnly Property Item(ByVal index As Integer) As ServiceSite
+  Default Public Overloads Property Item(ByVal index As Integer) As ServiceSite
     Get
       ' Typed indexer; an item that is not a ServiceSite makes DirectCast throw
       ' InvalidCastException.
       Return DirectCast(MyBase.Item(index), ServiceSite)
     End Get
+    Set(ByVal value As ServiceSite)
+      MyBase.Item(index) = value
+    End Set
   End Property
 
 #End Region

@@ -50,7 +50,7 @@ Public Class Startup
     Public Shared Sub Main(ByVal args() As String)
         Dim hwnd As Long
         Dim am As ApplicationManager
-        Dim user As AuthenticationManager
+        Dim user As WIC.Shared.Security.AuthenticationManager
         Dim lrc As Long
         Dim mainForm As frmParticipantList
         Try
@@ -112,10 +112,10 @@ Public Class Startup
 
                 am = New ApplicationManager
                 ' Log in.
-                user = New AuthenticationManager
+                user = New WIC.Shared.Security.AuthenticationManager
 
 
-                user = New AuthenticationManager
+                user = New WIC.Shared.Security.AuthenticationManager
 
                 am = New ApplicationManager
 
@@ -276,7 +276,7 @@ Public Class Startup
 
     End Sub
 
-    Private Shared Function SelectClinicLocation(ByRef authManager As AuthenticationManager, ByVal appManager As ApplicationManager) As Location
+    Private Shared Function SelectClinicLocation(ByRef authManager As WIC.Shared.Security.AuthenticationManager, ByVal appManager As ApplicationManager) As Location
         Dim clinicLocations As Locations
         Dim userLocation As New Location
         Dim frm As New WIC.Windows.Security.frmLocation
@@ -383,7 +383,7 @@ Public Class Startup
         Return userLocation
     End Function
 
-    Private Shared Function SelectAgencyLocation(ByRef authManager As AuthenticationManager, ByVal appManager As ApplicationManager) As Location
+    Private Shared Function SelectAgencyLocation(ByRef authManager As WIC.Shared.Security.AuthenticationManager, ByVal appManager As ApplicationManager) As Location
         Dim agencyLocations As Locations
         Dim userLocation As New Location
         agencyLocations = appManager.GetAgencyLocations(authManager.Locations)

@@ -67,7 +67,7 @@ Public Class frmBatchIssueHistory
                 Exit Sub
             End If
 
-            Me.Icon = ResourceManager.Icons
+            Me.Icon = ResourceManager.Icons(ResourceManager.IconResourceLocatorTypeEnum.FormIcon)
 
             Me.DGV.AutoGenerateColumns = False
             ' The default range runs from three months before today to today. AddMonths clamps the
@@ -165,7 +165,7 @@ Public Class frmBatchIssueHistory
             Dim batchIssueID As Integer = 0
             Integer.TryParse(txtBatchID.Text, batchIssueID)
 
-            mdsBatchIssueHistory = ServiceAgents.ServiceAgent.Instance.FoodInstrumentServiceAgent.GetBatchIssueHistory(umeStateWicID.Text, umeHouseholdID.Text, mACC.SelectedAgencyID, mACC.SelectedClinicID, strStartDate, strEndData, batchIssueID, SelectedVoidStatus)
+            mdsBatchIssueHistory = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent.GetBatchIssueHistory(umeStateWicID.Text, umeHouseholdID.Text, mACC.SelectedAgencyID, mACC.SelectedClinicID, strStartDate, strEndData, batchIssueID, SelectedVoidStatus)
 
             ' The service returns dates as strings. They are copied into the typed dt columns that
             ' the visible date columns bind to and format as MM/dd/yyyy. A blank string becomes
@@ -325,7 +325,7 @@ Public Class frmBatchIssueHistory
         Try
             Dim selectedBtchID As Integer = Me.SelectedBatchID
             If selectedBtchID >= 0 Then
-                ServiceAgent.Instance.ParticipantServicesAgent().UnlockBatch(selectedBtchID)
+                WIC.ServiceAgents.Instance.ParticipantServicesAgent().UnlockBatch(selectedBtchID)
             Else
                 MsgBox("Please select a batch row to Unlock locked Households that are in that batch.", MsgBoxStyle.OkOnly, Me.Text)
             End If
@@ -343,13 +343,13 @@ Public Class frmBatchIssueHistory
     Private Sub btnVoidEntireBatch_Click(sender As System.Object, e As System.EventArgs) Handles btnVoidEntireBatch.Click
         Cursor = Cursors.WaitCursor
         Try
-            If Not ApplicationManager.CurrentStaffMember.HasPermission(Security.AccessLevelTypeEnum.Add, FeatureTypeEnum.BatchIssueResolution) Then
+            If Not ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Add, FeatureTypeEnum.BatchIssueResolution) Then
                 Dim msg As String = "You need Add or Full permission for Batch Issue Resolution."
                 MsgBox(msg, MsgBoxStyle.Exclamation, Me.Text)
                 Exit Sub
             End If
 
-            If Not ApplicationManager.CurrentStaffMember.HasPermission(Security.AccessLevelTypeEnum.Full, FeatureTypeEnum.BatchIssue) Then
+            If Not ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Full, FeatureTypeEnum.BatchIssue) Then
                 ' The shared resource text is reworded by swapping "participant" for "batch".
                 Dim msg As String = GetString(PermissionErrorMessagesEnum.UnauthorizedAccessToFeature, AppTypeEnum.View, PermissionErrorMessagesTypeEnum.BatchIssue, FeatureTypeEnum.BatchIssue).Replace("#MSG#", GetString(PermissionErrorMessagesEnum.BatchIssueVoid, AppTypeEnum.View, PermissionErrorMessagesTypeEnum.Empty, FeatureTypeEnum.Empty)).Replace("participant", "batch")
 
@@ -419,14 +419,14 @@ Public Class frmBatchIssueHistory
     Private Sub btnReprint_Click(sender As System.Object, e As System.EventArgs) Handles btnReprint.Click
         Cursor = Cursors.WaitCursor
         Try
-            If Not ApplicationManager.CurrentStaffMember.HasPermission(Security.AccessLevelTypeEnum.Add, FeatureTypeEnum.BatchIssueResolution) Then
+            If Not ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Add, FeatureTypeEnum.BatchIssueResolution) Then
                 Dim msg As String = "You need Add or Full permission for Batch Issue Resolution."
                 MsgBox(msg, MsgBoxStyle.Exclamation, Me.Text)
                 Exit Sub
             End If
 
             ' Reprint needs the same two permissions as void.
-            If Not ApplicationManager.CurrentStaffMember.HasPermission(Security.AccessLevelTypeEnum.Full, FeatureTypeEnum.BatchIssue) Then
+            If Not ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Full, FeatureTypeEnum.BatchIssue) Then
                 Dim msg As String = GetString(PermissionErrorMessagesEnum.UnauthorizedAccessToFeature, AppTypeEnum.View, PermissionErrorMessagesTypeEnum.BatchIssue, FeatureTypeEnum.BatchIssue).Replace("#MSG#", GetString(PermissionErrorMessagesEnum.BatchIssueReprint, AppTypeEnum.View, PermissionErrorMessagesTypeEnum.Empty, FeatureTypeEnum.Empty)).Replace("participant", "batch")
 
                 MsgBox(msg, MsgBoxStyle.Exclamation, Me.Text)

@@ -48,11 +48,11 @@ Public Class frmBatchIssueHistoryDetail
 
       DGV.AutoGenerateColumns = False
 
-      If ApplicationMode = ApplicationModeType.RightToLeft Then
+      If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.RightToLeft Then
         'SPanish FI help
         HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.Spanish, WIC.Common.HelpIntegration.MainExecutableModeEnum.WinPartSpanishFI)
 
-      ElseIf ApplicationMode = ApplicationModeType.Server Then
+      ElseIf WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.Server Then
         HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.Spanish, WIC.Common.HelpIntegration.MainExecutableModeEnum.WinPart)
 
       End If

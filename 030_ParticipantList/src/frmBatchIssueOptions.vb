@@ -72,7 +72,7 @@ Public Class frmBatchIssueOptions
         ' order.
         Dim dgvcbo As DataGridViewComboBoxColumn = DirectCast(DGV.Columns(3), DataGridViewComboBoxColumn)  'First, assign the data source of the control to some populated object.
         Dim items As WicStatuses = New WicStatuses
-        mLocalReferenceData.GetData(LocalReferenceData.TableEnum.WICStatuses, GetMappings(Of WicStatusMapping), items)
+        mLocalReferenceData.GetData(LocalReferenceData.TableEnum.WICStatuses, WicStatusMapping.GetMappings(), items)
 
         ' The combo is bound only when the lookup returned rows; otherwise the category column
         ' stays unbound.

@@ -135,7 +135,7 @@ Public Class frmBatchIssueOptionsReprint
 
             End If
 
-            Dim iPrinter As New WIC.Windows.FoodInstruments.BatchIssuePrinter(mBatchID, Me.Text)
+            Dim iPrinter As New BatchIssuePrinter(mBatchID, Me.Text)
 
             ' When benefits were reprinted, the new batch holds only the reprinted households.
             ' Without a reprint, printing must be narrowed to the selected households.

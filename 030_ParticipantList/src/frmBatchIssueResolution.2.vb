@@ -121,7 +121,7 @@ Partial Public Class frmBatchIssueResolution
                 Exit Sub
             End If
 
-            Icon = ResourceManager.Icons
+            Icon = ResourceManager.Icons(ResourceManager.IconResourceLocatorTypeEnum.FormIcon)
 
 
             ' Only the columns defined in the designer are shown. Binding a source must not add a

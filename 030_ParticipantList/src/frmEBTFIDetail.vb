@@ -38,17 +38,17 @@ Public Class frmEBTFIDetail
 
         ' Any status not listed here leaves the label's existing text unchanged.
         Select Case mFIDispositionListItem.CheckStatus
-            Case Common.FIStatuses.Expired
+            Case FIStatuses.Expired
                 lblStatusText.Text = "Expired"
-            Case Common.FIStatuses.Issued
+            Case FIStatuses.Issued
                 lblStatusText.Text = "Issued"
-            Case Common.FIStatuses.OK
+            Case FIStatuses.OK
                 lblStatusText.Text = "Redeemed"
-            Case Common.FIStatuses.Stolen
+            Case FIStatuses.Stolen
                 lblStatusText.Text = "Stolen"
-            Case Common.FIStatuses.Void
+            Case FIStatuses.Void
                 lblStatusText.Text = "Voided"
-            Case Common.FIStatuses.PartialRedemption
+            Case FIStatuses.PartialRedemption
                 lblStatusText.Text = "Partial Redemption"
         End Select
 
@@ -71,7 +71,7 @@ Public Class frmEBTFIDetail
 
         ' Not <> makes this an equality test, so a date shows only for an Expired instrument that
         ' has one set; every other status shows "N/A".
-        If Not mFIDispositionListItem.CheckStatus <> Common.FIStatuses.Expired And Not mFIDispositionListItem.ExpirationDate = System.DateTime.MinValue Then
+        If Not mFIDispositionListItem.CheckStatus <> FIStatuses.Expired And Not mFIDispositionListItem.ExpirationDate = System.DateTime.MinValue Then
             lblExpirationDateText.Text = mFIDispositionListItem.ExpirationDate.ToShortDateString
         Else
             lblExpirationDateText.Text = "N/A"
@@ -150,14 +150,14 @@ Public Class frmEBTFIDetail
         Try
             With lrd
                 .GetData(Wic.LocalCache.LocalReferenceData.TableEnum.WicStatus, _
-                         Common.Mapping.WicStatusMapping.GetMappings, codes, Nothing, False)
+                         WIC.Common.Mapping.WicStatusMapping.GetMappings, codes, Nothing, False)
             End With
             searchFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("WicStatusCode", _
                                                                DRALENIA.BPDS.DataAccess.OperatorType.IsEqualTo, _
                                                                wicCategoryCode), _
                               DRALENIA.BPDS.DataAccess.ComparerType.And_)
 
-            codes = CType(codes.Search(searchFilters), Common.WicStatuses)
+            codes = CType(codes.Search(searchFilters), WIC.Common.WicStatuses)
             If codes.Count > 0 Then
                 result = codes.Item(0).Description
             Else

@@ -495,7 +495,7 @@ Partial Public Class frmParticipantList
     Private Function ParticipantIsHighRisk() As Boolean
 
         Dim IsHighRisk As Boolean = False
-        Dim Certification As Certification
+        Dim Certification As WIC.Participant.Certification
         Dim Member As Member
 
 
@@ -604,7 +604,7 @@ Partial Public Class frmParticipantList
         '
         ' Variables
         '
-        Dim PrescreenDialog As WIC.Windows.Participant.frmPrescreenApplicant
+        Dim PrescreenDialog As frmPrescreenApplicant
         Dim ParticipantListItem As ParticipantListItem
         Dim RowIndex As Integer
         Dim HasAddedOne As Boolean
@@ -628,7 +628,7 @@ Partial Public Class frmParticipantList
 
             End If
 
-            PrescreenDialog = New WIC.Windows.Participant.frmPrescreenApplicant
+            PrescreenDialog = New frmPrescreenApplicant
             '
             ' Get household Id
             '
@@ -732,7 +732,7 @@ Partial Public Class frmParticipantList
         '
         ' Variables
         '
-        Dim PrescreenDialog As WIC.Windows.Participant.frmPrescreenApplicant
+        Dim PrescreenDialog As frmPrescreenApplicant
         Dim FirstParticipantAddedToHousehold As Boolean
 
         '
@@ -744,7 +744,7 @@ Partial Public Class frmParticipantList
             '
             ' New Prescreen Form
             '
-            PrescreenDialog = New WIC.Windows.Participant.frmPrescreenApplicant
+            PrescreenDialog = New frmPrescreenApplicant
 
             With PrescreenDialog
                 Do
@@ -847,7 +847,7 @@ Partial Public Class frmParticipantList
         '
         ' Variables
         '
-        Dim PrescreenDialog As WIC.Windows.Participant.frmPrescreenApplicant
+        Dim PrescreenDialog As frmPrescreenApplicant
         Dim FirstParticipantAddedToHousehold As Boolean
 
         '
@@ -859,7 +859,7 @@ Partial Public Class frmParticipantList
             '
             ' New Prescreen Form
             '
-            PrescreenDialog = New WIC.Windows.Participant.frmPrescreenApplicant
+            PrescreenDialog = New frmPrescreenApplicant
 
             With PrescreenDialog
                 '

@@ -258,7 +258,7 @@ Partial Public Class frmParticipantList
                 If Utilities.IsValidCardNumber(pan) Then
                     ebtHH = New EBTHouseholdIDRecord(New dsEBTHouseholdIDRecord, Environment.MachineName)
                     objXlator = New DataSetTranslator
-                    xmlstring = ServiceInstance.ParticipantServices().LoadEBTHouseholdID(pan, Environment.MachineName, mCurrentClinicId, mCurrentAgencyId)
+                    xmlstring = WIC.ServiceAgents.ServiceInstance.ParticipantServices().LoadEBTHouseholdID(pan, Environment.MachineName, mCurrentClinicId, mCurrentAgencyId)
                     reader = New StringReader(xmlstring)
                     ebthhrecord = New dsEBTHouseholdIDRecord()
                     ' DTD processing is prohibited and no resolver is set, so a response carrying

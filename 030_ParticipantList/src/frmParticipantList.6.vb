@@ -325,9 +325,9 @@ Partial Public Class frmParticipantList : Inherits DRALENIA.BPDS.Windows.Forms.F
     Try
       ' MIMETO and PartialMIMETO modes never read the saved preference. In MIMETO the form forces the
       ' agency search instead.
-      If ApplicationMode = Utilities.ApplicationModeType.MIMETO Then
+      If Utilities.ApplicationMode = Utilities.ApplicationModeType.MIMETO Then
         Exit Sub
-      ElseIf ApplicationMode = Utilities.ApplicationModeType.PartialMIMETO Then
+      ElseIf Utilities.ApplicationMode = Utilities.ApplicationModeType.PartialMIMETO Then
         Exit Sub
       End If
       aListUserPreference = WIC.ServiceAgents.Instance.SecurityServicesAgent().GetUserProfile(System.Threading.Thread.CurrentPrincipal.Identity.Name)
@@ -424,11 +424,11 @@ Partial Public Class frmParticipantList : Inherits DRALENIA.BPDS.Windows.Forms.F
   End Function
 
   Private Sub ParticipantList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-    If ApplicationMode = Utilities.ApplicationModeType.ENV Then
+    If Utilities.ApplicationMode = Utilities.ApplicationModeType.ENV Then
       Me.HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.MainTB, WIC.Common.HelpIntegration.MainExecutableModeEnum.OnsiteEnvironment)
-    ElseIf ApplicationMode = Utilities.ApplicationModeType.PartialMIMETO Then
+    ElseIf Utilities.ApplicationMode = Utilities.ApplicationModeType.PartialMIMETO Then
       Me.HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.MainTB, WIC.Common.HelpIntegration.MainExecutableModeEnum.AppointmentEnvironment)
-    ElseIf ApplicationMode = Utilities.ApplicationModeType.MIMETO Then
+    ElseIf Utilities.ApplicationMode = Utilities.ApplicationModeType.MIMETO Then
       Me.HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.MainTB, WIC.Common.HelpIntegration.MainExecutableModeEnum.Caseload)
     End If
     Me.HelpProvider1.SetHelpKeyword(Me, "9800")     '' Help file Agency Participant folders
@@ -514,7 +514,7 @@ Partial Public Class frmParticipantList : Inherits DRALENIA.BPDS.Windows.Forms.F
 
       ' MIMETO mode always searches by agency and the user cannot change it. This runs after
       ' LoadUserPreferences, which returns early in MIMETO.
-      If ApplicationMode = Utilities.ApplicationModeType.MIMETO Then
+      If Utilities.ApplicationMode = Utilities.ApplicationModeType.MIMETO Then
         ' Only need At appointment settings, do not provide search Link
         radAgency.Checked = True
         radAgency.Enabled = False
@@ -604,7 +604,7 @@ Partial Public Class frmParticipantList : Inherits DRALENIA.BPDS.Windows.Forms.F
       umePAN.Text = String.Empty
       umePAN.Enabled = False
       mPreviousRowIndex = -1
-      If ApplicationMode = Utilities.ApplicationModeType.MIMETO Then
+      If Utilities.ApplicationMode = Utilities.ApplicationModeType.MIMETO Then
         ' Only need At appointment settings, do not provide search Link
         radAgency.Checked = True
         radAgency.Enabled = False

@@ -1,7 +1,7 @@
 #Region " Imports "
 
-Imports DRALENIA.NORTARIX.Windows.Forms
-Imports DRALENIA.NORTARIX.DataAccess
+Imports DRALENIA.BPDS.Windows.Forms
+Imports DRALENIA.BPDS.DataAccess
 
 Imports WIC.Common
 Imports WIC.Common.Constants
@@ -18,7 +18,7 @@ Imports WIC.LocalCache
 #End Region
 
 Partial Public Class frmParticipantList
-    Inherits DRALENIA.NORTARIX.Windows.Forms.Form
+    Inherits DRALENIA.BPDS.Windows.Forms.Form
 
 #Region " Fields "
 
@@ -123,7 +123,7 @@ Partial Public Class frmParticipantList
             ExternalSystemName = BusinessRules.GetExternalSystemState()
 
             'Establish brand new OPM just for this process
-            opm = ParticipantServicesAgent().CompileListOfParticipantsWithoutExternalID(mCurrentAgencyId, mCurrentClinicId)
+            opm = WIC.ServiceAgents.Instance.ParticipantServicesAgent().CompileListOfParticipantsWithoutExternalID(mCurrentAgencyId, mCurrentClinicId)
 
             ' Each pass handles one participant that has no external ID in the current agency
             ' and clinic; opm exposes that participant's fields until the next GotoNext.
@@ -155,7 +155,7 @@ Partial Public Class frmParticipantList
                     dlgFindPotentialMatches.CompletePrescreeningButtonLabel = "&Request New " & BusinessRules.GetExternalIDName
 
                     'Call Hardcoded Search and show results to user even if only 1 result is returned
-                    participants = ParticipantServicesAgent().SearchExternalSystem("", "", opm.LastName, opm.FirstName, opm.DateOfBirth.ToShortDateString, opm.Gender)
+                    participants = WIC.ServiceAgents.Instance.ParticipantServicesAgent().SearchExternalSystem("", "", opm.LastName, opm.FirstName, opm.DateOfBirth.ToShortDateString, opm.Gender)
 
                 End If
 
@@ -206,13 +206,13 @@ Partial Public Class frmParticipantList
                 If ExternalSystemName.ToUpper.StartsWith("MO") = True And opm.ExternalID.Trim.Length = 0 Then
 
                     'Assign new DCN
-                    opm.ExternalID = ParticipantServicesAgent().InsertNewParticipantAndReturnDCN(opm.LastName, opm.FirstName, opm.MiddleInitial, opm.SSN, opm.Gender, opm.DateOfBirth, opm.RaceEthnicity, opm.Language1)
+                    opm.ExternalID = WIC.ServiceAgents.Instance.ParticipantServicesAgent().InsertNewParticipantAndReturnDCN(opm.LastName, opm.FirstName, opm.MiddleInitial, opm.SSN, opm.Gender, opm.DateOfBirth, opm.RaceEthnicity, opm.Language1)
 
                 End If
             Loop
 
             'Even if no ExternalIDs were assigned, caller has to pick somehow that a completed process has ocurred
-            ParticipantServicesAgent().SaveExternalIDs(opm)
+            WIC.ServiceAgents.Instance.ParticipantServicesAgent().SaveExternalIDs(opm)
 
             ' Count is the number of participants processed, not the number of IDs actually
             ' assigned, so the message reports reprocessing rather than success per record.

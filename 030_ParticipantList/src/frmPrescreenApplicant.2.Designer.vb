@@ -887,7 +887,7 @@ Partial Public Class frmPrescreenApplicant
         Me.ucboHeardAboutWIC.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboHeardAboutWIC.Location = New System.Drawing.Point(132, 428)
         Me.ucboHeardAboutWIC.Name = "ucboHeardAboutWIC"
-        Me.ucboHeardAboutWIC.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboHeardAboutWIC.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboHeardAboutWIC.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboHeardAboutWIC.Size = New System.Drawing.Size(164, 22)
         Me.ucboHeardAboutWIC.TabIndex = 127
@@ -939,7 +939,7 @@ Partial Public Class frmPrescreenApplicant
         Me.ucboRegisterToVote.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboRegisterToVote.Location = New System.Drawing.Point(539, 102)
         Me.ucboRegisterToVote.Name = "ucboRegisterToVote"
-        Me.ucboRegisterToVote.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboRegisterToVote.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboRegisterToVote.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboRegisterToVote.Size = New System.Drawing.Size(200, 21)
         Me.ucboRegisterToVote.TabIndex = 19
@@ -969,7 +969,7 @@ Partial Public Class frmPrescreenApplicant
         Me.ucboEducationLevel.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboEducationLevel.Location = New System.Drawing.Point(95, 104)
         Me.ucboEducationLevel.Name = "ucboEducationLevel"
-        Me.ucboEducationLevel.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboEducationLevel.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboEducationLevel.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboEducationLevel.Size = New System.Drawing.Size(343, 21)
         Me.ucboEducationLevel.TabIndex = 18
@@ -999,7 +999,7 @@ Partial Public Class frmPrescreenApplicant
         Me.ucboMaritalStatus.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboMaritalStatus.Location = New System.Drawing.Point(95, 75)
         Me.ucboMaritalStatus.Name = "ucboMaritalStatus"
-        Me.ucboMaritalStatus.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboMaritalStatus.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboMaritalStatus.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboMaritalStatus.Size = New System.Drawing.Size(343, 21)
         Me.ucboMaritalStatus.TabIndex = 17
@@ -1029,7 +1029,7 @@ Partial Public Class frmPrescreenApplicant
         Me.ucboRelationshipRepresentative.DropDownStyle = Infragistics.Win.UltraWinGrid.UltraComboStyle.DropDownList
         Me.ucboRelationshipRepresentative.Location = New System.Drawing.Point(95, 45)
         Me.ucboRelationshipRepresentative.Name = "ucboRelationshipRepresentative"
-        Me.ucboRelationshipRepresentative.Padding = New System.Drawing.Size(0, 0)
+        Me.ucboRelationshipRepresentative.Padding = New System.Windows.Forms.Padding(0)
         Me.ucboRelationshipRepresentative.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ucboRelationshipRepresentative.Size = New System.Drawing.Size(271, 21)
         Me.ucboRelationshipRepresentative.TabIndex = 16

@@ -255,16 +255,16 @@ Public Property StateWicIdCollection() As Hashtable
 
     Private Sub LoadResidenceCounty(Optional ByVal residenceState As String = "")
 
-        Dim counties As New Utilities.Counties
+        Dim counties As New WIC.Utilities.Counties
         Try
             ' Detached during rebinding so that setting DataSource and SelectedIndex does not run
             ' the county change handler. It is reattached once the list is bound.
             RemoveHandler cboResidenceCounty.SelectedIndexChanged, AddressOf cboResidenceCounty_SelectedIndexChanged
 
             Dim referenceData As New LocalCache.LocalReferenceData
-            Dim countyCache As New Utilities.Counties
+            Dim countyCache As New WIC.Utilities.Counties
             referenceData.GetData(LocalCache.LocalReferenceData.TableEnum.County, _
-                           Utilities.Mapping.CountyMapping.GetMappings, _
+                           WIC.Utilities.Mapping.CountyMapping.GetMappings, _
                            countyCache, Nothing, False)
 
             Dim filters As New Filters
@@ -336,14 +336,14 @@ Public Property StateWicIdCollection() As Hashtable
 
     Private Sub LoadResidenceCity(Optional ByVal householdCounty As String = "")
 
-        Dim cities As New Utilities.LocalMunicipalities
-        Dim municipal As New Utilities.LocalMunicipalities
+        Dim cities As New WIC.Utilities.LocalMunicipalities
+        Dim municipal As New WIC.Utilities.LocalMunicipalities
         Dim referenceData As New LocalCache.LocalReferenceData
         Dim filters As New Filters
         Try
 
             referenceData.GetData(LocalCache.LocalReferenceData.TableEnum.LocalMunicipality, _
-                       Utilities.Mapping.LocalMunicipalityMapping.GetMappings, _
+                       WIC.Utilities.Mapping.LocalMunicipalityMapping.GetMappings, _
                        municipal, Nothing, False)
 
             ' A county passed in takes precedence over the selected county. If neither exists,
@@ -382,7 +382,7 @@ Public Property StateWicIdCollection() As Hashtable
 
     Private Sub PopulateResidenceZIP()
 
-        Dim zips As New Utilities.CountyCityByZipItems
+        Dim zips As New WIC.Utilities.CountyCityByZipItems
         Dim referenceData As New LocalCache.LocalReferenceData
         Dim filters As New Filters
         Try
@@ -391,7 +391,7 @@ Public Property StateWicIdCollection() As Hashtable
             If cboResidenceCounty.SelectedValue.ToString <> "" And cboResidenceCity.SelectedValue.ToString <> "" And Not mUpdatingZIP And Not mUpdatingCounty Then
                 filters.Add(New Filter("CountyCd", OperatorType.Equal, cboResidenceCounty.SelectedValue.ToString), ComparerType.And)
                 filters.Add(New Filter("LocalMunicipalityID", OperatorType.Equal, cboResidenceCity.SelectedValue.ToString), ComparerType.And)
-                referenceData.GetData(LocalCache.LocalReferenceData.TableEnum.CountyCity, Utilities.Mapping.CountyCityByZipMapping.GetMappings, zips, filters, False)
+                referenceData.GetData(LocalCache.LocalReferenceData.TableEnum.CountyCity, WIC.Utilities.Mapping.CountyCityByZipMapping.GetMappings, zips, filters, False)
                 If Not zips Is Nothing Then
                     If zips.Count = 1 Then
                         ' The ZIP is overwritten only when it has fewer than five characters or
@@ -409,7 +409,7 @@ Public Property StateWicIdCollection() As Hashtable
                         zips.Sort("ZipCode", SortDirection.Ascending)
                         Dim zipString As String = ""
                         Dim selectionCount As Integer = 0
-                        For Each zip As Utilities.CountyCityByZip In zips
+                        For Each zip As WIC.Utilities.CountyCityByZip In zips
                             ' AndAlso keeps Substring(0, 5) from running on a ZIP shorter than
                             ' five characters.
                             If umeResidenceZip.Text.Length >= 5 AndAlso umeResidenceZip.Text.Substring(0, 5) = zip.ZipCode Then
@@ -501,11 +501,11 @@ Public Property StateWicIdCollection() As Hashtable
 
     Private Sub LoadHeardAboutWIC()
         Try
-            Dim contactTypes As New Utilities.ReferenceDictionaryItems
+            Dim contactTypes As New WIC.Utilities.ReferenceDictionaryItems
             Dim referenceData As New LocalCache.LocalReferenceData
             referenceData = New LocalCache.LocalReferenceData
             referenceData.GetData(LocalCache.LocalReferenceData.TableEnum.ReferenceDictionaryItem, _
-                            Utilities.Mapping.ReferenceDictionaryItemMapping.GetMappings, _
+                            WIC.Utilities.Mapping.ReferenceDictionaryItemMapping.GetMappings, _
                             contactTypes, Nothing, False)
             Dim filters As New Filters
             ' Only active entries in the HOWHEARD category are offered, ordered by SortValue

@@ -53,7 +53,7 @@ Partial Public Class frmPrescreenApplicant
 
             serviceSiteDS = New ServiceSites
             localReferences.GetData(LocalCache.LocalReferenceData.TableEnum.ServiceSite,
-                         Utilities.Mapping.ServiceSiteMapping.GetMappings,
+                         WIC.Utilities.Mapping.ServiceSiteMapping.GetMappings,
                                       serviceSiteDS)
 
             'filter records where the AgencyId equal the current selected agency
@@ -285,7 +285,7 @@ Partial Public Class frmPrescreenApplicant
                 zipFilters.Add(New Filter("ZipCode", OperatorType.Equal, zipCode))
                 localReference = New LocalCache.LocalReferenceData
                 localReference.GetData(LocalCache.LocalReferenceData.TableEnum.CountyCityByZip,
-                                       Utilities.Mapping.CountyCityByZipMapping.GetMappings, countyCitiesByZip, zipFilters)
+                                       WIC.Utilities.Mapping.CountyCityByZipMapping.GetMappings, countyCitiesByZip, zipFilters)
                 ' When a 9-digit ZIP has no match, the lookup is retried with its first five
                 ' digits; 123456789 is retried as 12345.
                 If countyCitiesByZip.Count = 0 And zipCode.Length > 5 Then
@@ -295,7 +295,7 @@ Partial Public Class frmPrescreenApplicant
                     zipFilters.Add(New Filter("ZipCode", OperatorType.Equal, zipCode))
 
                     localReference.GetData(LocalCache.LocalReferenceData.TableEnum.CountyCityByZip,
-                                       Utilities.Mapping.CountyCityByZipMapping.GetMappings, countyCitiesByZip, zipFilters)
+                                       WIC.Utilities.Mapping.CountyCityByZipMapping.GetMappings, countyCitiesByZip, zipFilters)
                 End If
 
                 If countyCitiesByZip.Count >= 1 Then
@@ -473,7 +473,7 @@ Partial Public Class frmPrescreenApplicant
                 zipCode = umeResidenceZip.GetText(0).Trim
                 zipFilters.Add(New Filter("ZipCode", OperatorType.Equal, zipCode))
                 localReference.GetData(LocalCache.LocalReferenceData.TableEnum.CountyCityByZip,
-                                       Utilities.Mapping.CountyCityByZipMapping.GetMappings, countyCitiesByZip, zipFilters)
+                                       WIC.Utilities.Mapping.CountyCityByZipMapping.GetMappings, countyCitiesByZip, zipFilters)
                 If countyCitiesByZip.Count = 0 And zipCode.Length > 5 Then
                     zipCode = zipCode.Substring(0, 5)
 
@@ -481,7 +481,7 @@ Partial Public Class frmPrescreenApplicant
                     zipFilters.Add(New Filter("ZipCode", OperatorType.Equal, zipCode))
 
                     localReference.GetData(LocalCache.LocalReferenceData.TableEnum.CountyCityByZip,
-                                       Utilities.Mapping.CountyCityByZipMapping.GetMappings, countyCitiesByZip, zipFilters)
+                                       WIC.Utilities.Mapping.CountyCityByZipMapping.GetMappings, countyCitiesByZip, zipFilters)
                 End If
                 If countyCitiesByZip.Count = 0 Then
                     mBrokenRules.Add(Rule.LevelTypeEnum.Error, "ZIP code '" & zipCode & "' is unknown.",

@@ -342,7 +342,7 @@ Partial Public Class frmPrescreenApplicant
     End Sub
 
     Private Sub txtResidenceAddress_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtResidenceAddress.KeyPress
-        e.Handled = Not Utilities.IsAddressCharacter(AscW(e.KeyChar))
+        e.Handled = Not Utilities.IsAddressValid(AscW(e.KeyChar))
     End Sub
 
     Private Sub umeResidenceState_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles umeResidenceState.KeyPress
@@ -350,7 +350,7 @@ Partial Public Class frmPrescreenApplicant
     End Sub
 
     Private Sub txtMailingAddress_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMailingAddress.KeyPress
-        e.Handled = Not Utilities.IsAddressCharacter(AscW(e.KeyChar))
+        e.Handled = Not Utilities.IsAddressValid(AscW(e.KeyChar))
     End Sub
 
     Private Sub txtMailingCity_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMailingCity.KeyPress

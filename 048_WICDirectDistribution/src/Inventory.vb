@@ -9,6 +9,11 @@ Partial Public Class Inventory
         Adjust
         Report
         Edit
+        eEditByBatchReceivables = Edit
+        [Select] = Report
+        AddCVBUPC = Receive
+        CVBInventoryAdjustment = Adjust
+        TransferCVB = 5
     End Enum
 
     Public Enum ReportType
@@ -16,6 +21,9 @@ Partial Public Class Inventory
         InventoryBalances
         InventoryAdjustments
         PriceList
+        Balances = InventoryBalances
+        Adjustments = InventoryAdjustments
+        Prices = PriceList
     End Enum
 
 #Region "Properites"

@@ -14,4 +14,8 @@ Public Enum CheckStatusTypeEnum As Integer
     Issued
     PartiallyRedeemed
     Lost
+    OK = Redeemed
+    Void = Voided
+    PartialRedemption = PartiallyRedeemed
+    PartialRdm = PartiallyRedeemed
 End Enum

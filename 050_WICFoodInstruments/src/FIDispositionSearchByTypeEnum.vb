@@ -10,4 +10,10 @@ Public Enum FIDispositionSearchByTypeEnum As Integer
     PAN
     SerialNumber = CheckNumber
     WicId = StateWicId
+    SearchByPAN = PAN
+    SearchByStateWicId = StateWicId
+    SearchByHouseholdId = HouseholdId
+    SearchByVendor = VendorId
+    EBTPAN = PAN
+    PARTICIPANTID = HouseholdId
 End Enum

@@ -291,6 +291,8 @@ Partial Public Class BusinessRules
     Public Enum CertDateTypeEnum As Integer
         cdtEffectiveDate = 0
         cdtStartDate = 1
+        CertEligEffDate = cdtEffectiveDate
+        CertStartDate = cdtStartDate
     End Enum
 
     Public Enum HealthNoteSortOrderEnum As Integer
@@ -314,6 +316,8 @@ Partial Public Class BusinessRules
     Public Enum OnSiteDisplayModeEnum As Integer
         osdmOldestHouseholdMember = 0
         osdmAllHouseholdMembers = 1
+        AllPotentialGroupMembers = osdmOldestHouseholdMember
+        CrossClinicPotentialGroupMembers = osdmAllHouseholdMembers
     End Enum
 
     Public Enum VendorIDAssignmentMethodEnum As Integer

@@ -756,6 +756,19 @@ Public Class Dictionary
         VendorOwnerShipStructures = dcOwnerType
         VendorStatusTypes = dcVendorListStatus
         VendorStatuses = dcVendorListStatus
+        BreastfeedingDuration = dcBFAmountCode
+        TermReason = dcTermReason
+        FoodInstrumentVoidReason = dcVoidReason
+        MiscellaneousContactType = dcNutritionEducationType
+        EBTCardStatus = dcEBTStatus
+        YesNoDeclinedToAnswer = dcRegisterToVote
+        CorrespondencePreference = dcCorrespondenceLanguages
+        IssueFrequency = dcIssuanceFrequency
+        HouseholdIncomeVerification = dcIncomeProof
+        FrequenciesIssuance = dcIssuanceFrequency
+        BatchProcessFiles = dcEBTBatchFileNames
+        BatchFiles = dcEBTDailyFileNames
+        FeatureGroupType = dcFeatureGroup
     End Enum
 
     ''' <summary>Event type codes (dcEventType) of vendor visits.</summary>

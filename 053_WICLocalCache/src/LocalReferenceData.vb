@@ -361,6 +361,13 @@ Public Class LocalReferenceData
         Age_Category = AgeCategory
         PeerGroupTable = PeerGroup
         ServiceSiteTable = ServiceSite
+        CountyCity = CountyCityByZip
+        ServiceSites_ByAgency = ServiceSite
+        Station = ServiceSite
+        ethnicity = RaceEthnicity
+        localmuniciplaity = LocalMunicipality
+        LocationListItem = Location
+        AgencyClinic = ServiceSite
     End Enum
 
     Private mDataPath As String

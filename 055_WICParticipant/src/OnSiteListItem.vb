@@ -261,7 +261,7 @@ End Class
 Public Class OnSiteListItems
     Inherits BusinessObjectCollection
 
-    Public Shadows Property Item(ByVal index As Integer) As OnSiteListItem
+    Default Public Shadows Property Item(ByVal index As Integer) As OnSiteListItem
         Get
             ' CType throws InvalidCastException if the stored element is not an OnSiteListItem.
             Return CType(MyBase.Item(index), OnSiteListItem)

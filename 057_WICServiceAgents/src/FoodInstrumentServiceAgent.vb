@@ -15,6 +15,15 @@ Imports WIC.Common
 Public Class FoodInstrumentServiceAgent
     Inherits ServiceAgentBase
 
+    ''' <summary>The void status a benefit batch history search asks for (the voidStatus argument of
+    ''' GetBatchIssueHistory, 1 by default).</summary>
+    Public Enum VoidedCheckStatusEnum
+        All = 1
+        NotVoided = 2
+        Voided = 3
+    End Enum
+
+
     ' **********************************************************************
     '
     '  Constructor

@@ -24,6 +24,7 @@ Public Class DateRange
         TodayOrBefore = 2
         TodayOrAfter = 3
         AfterToday = 4
+        Required = DoNotCare
     End Enum
     <System.ComponentModel.Browsable(True), system.ComponentModel.DefaultValue(true)> _
         Public Property RequiredBothIfEitherEntered() As Boolean

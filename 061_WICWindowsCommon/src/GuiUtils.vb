@@ -185,10 +185,10 @@ Public Class GuiUtils
     End Function
 
     Public Shared Sub AddColumnToTableStyle _
-    (ByVal ts As System.Windows.Forms.DataGridTableStyle, _
+    (ByVal dgtableStyle As System.Windows.Forms.DataGridTableStyle, _
      ByVal MappingName As String, _
      ByVal HeaderText As String, _
-     ByVal Width As Integer, _
+     ByVal nWidth As Integer, _
      Optional ByVal format As String = "", _
      Optional ByVal alignment As System.Windows.Forms.HorizontalAlignment = System.Windows.Forms.HorizontalAlignment.Left, _
      Optional ByVal setbackColor As Boolean = False)
@@ -199,24 +199,24 @@ Public Class GuiUtils
             Dim col As New DataGridTextColumn
             col.MappingName = MappingName
             col.HeaderText = HeaderText
-            col.Width = Width
+            col.Width = nWidth
             col.Alignment = alignment
             col.ReadOnly = True
             If format.Length > 0 Then
                 col.Format = format
             End If
-            ts.GridColumnStyles.Add(col)
+            dgtableStyle.GridColumnStyles.Add(col)
         Else
             Dim col As New DataGridColoredTextBoxColumn(Color.LightGray)
             col.MappingName = MappingName
             col.HeaderText = HeaderText
-            col.Width = Width
+            col.Width = nWidth
             col.Alignment = alignment
             col.ReadOnly = True
             If format.Length > 0 Then
                 col.Format = format
             End If
-            ts.GridColumnStyles.Add(col)
+            dgtableStyle.GridColumnStyles.Add(col)
         End If
     End Sub
 

@@ -77,6 +77,7 @@ Public Class frmPotentialDuplicateApplicant
         Obrodor = 0
         Velvirex = 1
         Spirit = 2
+        Potential = Velvirex
     End Enum
 
     Public Sub New()

@@ -118,7 +118,7 @@ Public Class Startup
             ' Errors while logging the exit are ignored so that Application.Exit still runs.
             Try
                 'log exit from system
-                If mLogEntryId > 0 Then ServiceInstance.SecurityServices().LogSystemExit(mLogEntryId)
+                If mLogEntryId > 0 Then WIC.ServiceAgents.ServiceInstance.SecurityServices().LogSystemExit(mLogEntryId)
             Catch ex As System.Exception
                 'eat  this exception
             End Try
@@ -148,7 +148,7 @@ Public Class Startup
         Dim xlator As New Translator
         xlator.toXML(aLogItem, transactionXML)
         Dim responseXML As String = ""
-        responseXML = ServiceInstance.SecurityServices.LogSystemEntry(transactionXML)
+        responseXML = WIC.ServiceAgents.ServiceInstance.SecurityServices.LogSystemEntry(transactionXML)
 
         xlator = New Translator
         Dim entryId As String = ""

@@ -387,7 +387,7 @@ Public Class frmMIMETOReportCriteria1
 
             ' Reached only when Verify did not throw; setting DialogResult closes the dialog with
             ' OK.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             HandleException(ex, Me.Text)
         End Try

@@ -242,9 +242,9 @@ Public Class frmMain
 
 			End If
 
-			roleXMLString = ServiceInstance.SecurityServices.GetRoles("", 0)
+			roleXMLString = WIC.ServiceAgents.ServiceInstance.SecurityServices.GetRoles("", 0)
 
-			oTranslator.fromXML(XML:=roleXMLString, oObj:=mRoles)
+			oTranslator.fromXML(roleXMLString, mRoles)
 
 			If mRoles.Count > 0 Then
 				' Sorted by Name before binding, so row 0 is the first role alphabetically.
@@ -459,8 +459,8 @@ Public Class frmMain
 
 				End If
 
-				userProfilesXML = ServiceInstance.SecurityServices.GetUserProfiles
-				oTranslator.fromXML(XML:=userProfilesXML, oObj:=mUserProfiles)
+				userProfilesXML = WIC.ServiceAgents.ServiceInstance.SecurityServices.GetUserProfiles
+				oTranslator.fromXML(userProfilesXML, mUserProfiles)
 
 				If mUserProfiles.Count > 0 Then
 					.BindingContext = New BindingContext
@@ -1061,7 +1061,7 @@ Public Class frmMain
 
 		Try
 			oTranslator = New Translator
-			remoteMachinesXML = ServiceInstance.SecurityServices.GetAllRemoteMachines()
+			remoteMachinesXML = WIC.ServiceAgents.ServiceInstance.SecurityServices.GetAllRemoteMachines()
 
 			' Cleared in place, so the bound instance stays the one the double-click handler
 			' compares against.
@@ -1104,7 +1104,7 @@ Public Class frmMain
 
 			lrd.GetData(LocalReferenceData.TableEnum.Agency, AgencyMapping.GetMappings, agencies, aFilter, False)
 
-			ClinicsXML = ServiceInstance.SystemServices.GetAllClinics()
+			ClinicsXML = WIC.ServiceAgents.ServiceInstance.SystemServices.GetAllClinics()
 
 			' Cleared in place rather than replaced, keeping the instance that the
 			' double-click handler compares against DataSource.
@@ -1547,7 +1547,7 @@ Public Class frmMain
 			If AskQuestion(strMsg, Me.Text) = System.Windows.Forms.DialogResult.Yes Then
 				' The service returns an empty string on success. Any text means the delete
 				' failed, and the grid is then not reloaded.
-				XMLValue = CStr(ServiceInstance.SecurityServices.DeleteUserProfile(mUserProfiles(RowIndex).UserId))
+				XMLValue = CStr(WIC.ServiceAgents.ServiceInstance.SecurityServices.DeleteUserProfile(mUserProfiles(RowIndex).UserId))
 
 				oTrans = New DRALENIA.BPDS.DataAccess.Translator
 
@@ -1606,7 +1606,7 @@ Public Class frmMain
 				Call oTrans.toXML(oRole, tempXmlString)
 
 
-				ServiceInstance.SecurityServices.DeleteRole(tempXmlString)
+				WIC.ServiceAgents.ServiceInstance.SecurityServices.DeleteRole(tempXmlString)
 
 				' added to keep the grid in sync after a delete operation.
 				AddColumnsToRolesGrid()
@@ -1742,7 +1742,7 @@ Public Class frmMain
 						result = String.Empty
 						oTranslator.toXML(oServiceSite, result)
 
-						result = ServiceInstance.SystemServices.SaveServiceSite(result)
+						result = WIC.ServiceAgents.ServiceInstance.SystemServices.SaveServiceSite(result)
 
 						oTranslator = New Translator
 

@@ -175,7 +175,7 @@ Public Class frmRoleProfile
         AccessLevelsCol = New AccessLevels
         Translator = New Translator
 
-        _strXml = ServiceInstance.SecurityServices().GetAccessLevels()
+        _strXml = WIC.ServiceAgents.ServiceInstance.SecurityServices().GetAccessLevels()
         With Translator
             .fromXML(_strXml, CType(AccessLevelsCol, BusinessObjectCollection))
         End With
@@ -414,7 +414,7 @@ Public Class frmRoleProfile
 
         ElseIf FormMode = FormModeTypeEnum.Add Then
             ' Fill the Feature collection from the service call.
-            FeaturesXml = ServiceInstance.SecurityServices().GetFeatures()
+            FeaturesXml = WIC.ServiceAgents.ServiceInstance.SecurityServices().GetFeatures()
             With t    ' Translator
                 .fromXML(FeaturesXml, CType(Me.mFeatures, BusinessObjectCollection))
             End With

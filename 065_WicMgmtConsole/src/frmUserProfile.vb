@@ -995,7 +995,7 @@ Public Class frmUserProfile
 
                 result = MessageBox.Show("Do you want to reset the password for user " & Me.txtUserId.Text.Trim() & " to the system default value?", "Confirm Reset Password", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
-                If result = Windows.Forms.DialogResult.Yes Then
+                If result = System.Windows.Forms.DialogResult.Yes Then
 
                     mUnencryptedPassword = Me.CreateDefaultPassword
                     mUserProfile.PwdChangeNextLogin = True

@@ -131,6 +131,8 @@ Namespace FoodInstrumentServices
         
         WicId = StateWicId
         BenefitNumber = CheckNumber
+        EBTPAN = PAN
+        PARTICIPANTID = HouseholdId
     End Enum
     
     '''<remarks/>

@@ -55,5 +55,8 @@ Namespace Settings
         Primary = Report
         LaserDuplex = Document
         StandardTractor = Check
+        ParticipantList = Report
+        None = 0
+        LaserOutputPrinter = Report
     End Enum
 End Namespace

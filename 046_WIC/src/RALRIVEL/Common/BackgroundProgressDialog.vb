@@ -157,6 +157,8 @@ Public Class BackgroundProgressDialog
         DisableUserClosingControls = 1 << 0
         HideCancelButton = 1 << 1
         HideClose = 1 << 2
+        ShowAllProgressInfo = 0
+        ShowProgressBar = 0
     End Enum
 
 #End Region

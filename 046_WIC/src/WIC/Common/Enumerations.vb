@@ -90,6 +90,9 @@ Public Enum CallingModuleTypeEnum
     ScheduleJobAdminApp = cmtAA
     Troubleshooting = cmtAA
     AdminReportsViewLog = cmtAA
+    FoodInstrumentIssuance = cmtCAS
+    BenefitsBatch = cmtCAS
+    Admin = cmtAA
 End Enum
 
 <Serializable()> _
@@ -241,6 +244,7 @@ Public Enum StateOfficeReportEnum
     AllReport = All
     SERVICE_SITE = Clinic
     ALL_AGENCIES = All
+    Row = Clinic
 End Enum
 
 ''' <summary>
@@ -249,6 +253,7 @@ End Enum
 Public Enum ReprintReasonEnum
     Lost = 0
     Stolen = 1
+    None = Lost
 End Enum
 
 <Serializable()> _
@@ -286,6 +291,7 @@ Public Enum ModeEnum
     Insert = [Void]
     Delete = LostStolen
     Modify = CustodyChange
+    None = [Void]
 End Enum
 
 ''' <summary>
@@ -302,6 +308,8 @@ Public Enum BenefitsRePrintReasonEnum
     Lost_Stolen_MarkedLostStolen = brprLostStolen
     Rewrite_CustodianChange_CorrectError = brprCustodyChange
     Replace = brprReplaced
+    None = brprOriginalIssuance
+    SuspectedStoleLostPaid = brprLostStolen
 End Enum
 
 ''' <summary>

@@ -177,6 +177,27 @@ Public Class HelpIntegration
         PrintShopVendor = VendorList
         Action = VendorList
         VendorFolder = VendorList
+        BPDSL2 = ParticipantList
+        CtADMS = ParticipantList
+        MainTB = ParticipantList
+        Spanish = ParticipantList
+        Spirit = ParticipantList
+        WIC_Clinic = ParticipantList
+        AppAdmin = SystemAdministration
+        Admin = SystemAdministration
+        WicApplication = SystemAdministration
+        WICSysAdmin = SystemAdministration
+        WicSystemAdmin = SystemAdministration
+        SystemAdmin = SystemAdministration
+        SYSADMIN = SystemAdministration
+        WICSystemAdministration = SystemAdministration
+        WICInterface = SystemAdministration
+        WICADM = SystemAdministration
+        WICWebServiceSiteFavorites = SystemAdministration
+        WicMgmtConsole = ManagementConsole
+        MGMT = ManagementConsole
+        WICMgmt = ManagementConsole
+        Console = ManagementConsole
     End Enum
 
     ''' <summary>
@@ -321,6 +342,33 @@ Public Class HelpIntegration
         ItemPackageMod = Any
         [Single] = Any
         CheckOutWizard = CheckOut
+        SPIRIT = Any
+        CallCenter = Any
+        WinPartSpanishFI = Clinic
+        WinPart = Clinic
+        Vista = Clinic
+        Internet = Clinic
+        Version80 = Clinic
+        Version85 = Clinic
+        OnsiteEnvironment = Clinic
+        AppointmentEnvironment = Clinic
+        Caseload = Clinic
+        LO = Clinic
+        ClinicState = Clinic
+        LA = CAS
+        SO = State
+        StateAgencyState = State
+        FullApplication = Any
+        Development = Any
+        User = Any
+        MainApplication = Any
+        NotAvailable = Any
+        SystemAdministrationEXE = Any
+        Displayed = Any
+        Management = Any
+        Console = Any
+        ClosingWindow = Any
+        Open = Any
     End Enum
 
 #End Region

@@ -205,6 +205,7 @@ Namespace WIC.Common
             UserDontHavePermissionToPlanningVisitType = 31011
             UserDontHavePermissionToPlanningVisitTypeForOccurence = 31012
             UserNotAuthorized = 31013
+            TheUserDoesNotHaveAccessToThisApplication = 31004
         End Enum
 
         ''' <summary>Feature permission messages; values are message numbers.</summary>

@@ -129,6 +129,24 @@ Namespace WIC.Common
             Offline = 56
             OffSiteStandAlone = 57
             HouseholdProxyAtLocalAgency = 58
+            Participant = Clinic
+            Caseload = Clinic
+            BPDSL2 = 59
+            SPIRIT = 60
+            RightToLeft = 61
+            Server = 62
+            Desktop = 63
+            Version80 = 64
+            Version85 = 65
+            ELECTRONIC_FILE_ROOM = 66
+            ClinicSite = 67
+            Planner = 68
+            OutreachScreening = 69
+            MIMETO = 70
+            PartialMIMETO = 71
+            ENV = 72
+            CallCenter = 73
+            Batch = 74
         End Enum
 
         Public Enum LocalDBConnectionStatus

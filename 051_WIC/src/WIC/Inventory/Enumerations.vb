@@ -30,6 +30,8 @@ Namespace WIC.Inventory
         NOWIC = itBFCounselor
         Issue = itParticipant
         NonWicWoman = itNonWicWoman
+        None = itBFCounselor
+        Participant = itParticipant
     End Enum
 
 End Namespace

@@ -8,7 +8,7 @@ Public Class RemoteMachines
 
 
 #Region " Public Property "
-    Public Shadows Property Item(ByVal index As Integer) As RemoteMachine
+    Default Public Shadows Property Item(ByVal index As Integer) As RemoteMachine
         Get
             Return CType(MyBase.Item(index), RemoteMachine)
         End Get

@@ -8,7 +8,7 @@ Public Class Roles
 
 
 #Region " Public Property "
-    Public Shadows Property Item(ByVal index As Integer) As Role
+    Default Public Shadows Property Item(ByVal index As Integer) As Role
         Get
             Return CType(MyBase.Item(index), Role)
         End Get

@@ -38,5 +38,9 @@ Namespace WIC.Windows.Inventory
         Brand = mtManufacturerBrandList
         [Type] = mtManufacturerBrandTypeList
         Product = mtProductList
+        ManufacturerBrand = mtManufacturerBrandList
+        ManufacturerBrandType = mtManufacturerBrandTypeList
+        Supplier = mtSuppliersList
+        Location = mtLocationList
     End Enum
 End Namespace

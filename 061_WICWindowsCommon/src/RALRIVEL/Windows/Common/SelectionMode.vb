@@ -55,5 +55,15 @@ Public Enum SelectionMode
     MakeSelection = SingleSelect
     Off = SingleSelect
     ExtActiveCell = SingleSelect
+    ClickSelect = SingleSelect
+    FullRowSelectMode = SingleSelect
+    LIST = SingleSelect
+    Full = SingleSelect
+    ColumnEdit = SingleSelect
+    FullPopulation = SingleSelect
+    Auto = SingleSelect
+    SingleRowMode = SingleSelect
+    Edit = SingleSelect
+    OneAndOnlyOne = SingleSelect
 End Enum
 End Namespace
