@@ -8206,6 +8206,14 @@ FROM LOCATION l
 INNER JOIN USERLOCATIONROLE r ON r.LOCATIONID = l.LocationID
 LEFT JOIN SERVICESITE s ON s.AGENCYID = l.AgencyID AND s.SERVICESITEID = l.ServiceSiteID;
 
+-- V_Roles: WIC/Security/SecurityManager.GetRoles; the roles a user holds at a location (USERLOCATIONROLE), as rows of
+-- Role with the user and the location they are held by.
+CREATE VIEW V_Roles AS
+SELECT r.RoleID, r.RoleName, r.DESCRIPTION, r.CREATEUSERID, r.CREATEDTTM, r.MODIFYUSERID, r.MODIFYDTTM,
+       ulr.USERID AS UserId, ulr.LOCATIONID AS LocationId
+FROM Role r
+INNER JOIN USERLOCATIONROLE ulr ON ulr.ROLEID = r.RoleID;
+
 -- ======== 059_WICVendor
 
 -- ABUSE: Mapping/AbuseMapping.vb
@@ -10689,4 +10697,20 @@ CREATE TABLE OfflineClinicFlag (
     ServiceSiteID varchar(3) NOT NULL,
     IsOffline varchar(1) NULL,
     PRIMARY KEY (AgencyID, ServiceSiteID)
+);
+
+-- CheckLayout: the state's check print layouts; ParticipantList (030 Startup) asks FoodInstrumentsManager
+-- .DoesStateUseCustomLayout whether a row has UseCheckLayout = 'Y' before it writes CheckDocumentCustom.xml.
+CREATE TABLE CheckLayout (
+    LayoutID int NOT NULL,
+    Description varchar(50) NULL,
+    ChecksPerPage int NULL,
+    CheckHeight int NULL,
+    CheckItemOffset int NULL,
+    UseCheckLayout varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserId varchar(20) NULL,
+    ModifyDttm datetime NULL,
+    PRIMARY KEY (LayoutID)
 );

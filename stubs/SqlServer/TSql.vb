@@ -352,6 +352,35 @@ Friend Module TSql
     End Function
 
     ''' <summary>Rewrites one statement into the SQLite form.</summary>
+    ''' <summary>
+    ''' A call of a scalar user function of db/functions/&lt;name&gt;.sql, as the expression that file holds (in
+    ''' parentheses) with each parameter its "-- Parameters: @a, @b" line names replaced by the call's argument;
+    ''' Nothing when there is no such file.
+    ''' </summary>
+    Private Function UserFunction(ByVal name As String, ByVal L As List(Of Tok), ByVal open As Integer) As List(Of Tok)
+        Dim dir As String = Path.Combine(Program.DbFolder, "functions")
+        If Not Directory.Exists(dir) Then Return Nothing
+        Dim file As String = Directory.GetFiles(dir, "*.sql").FirstOrDefault(Function(f) Path.GetFileNameWithoutExtension(f).Equals(name, StringComparison.OrdinalIgnoreCase))
+        If file Is Nothing Then Return Nothing
+        Dim lines = System.IO.File.ReadAllLines(file)
+        Dim header = lines.FirstOrDefault(Function(ln) ln.TrimStart().StartsWith("-- Parameters:", StringComparison.OrdinalIgnoreCase))
+        Dim pars = If(header Is Nothing, New String() {}, header.Substring(header.IndexOf(":"c) + 1).Split(","c).Select(Function(x) x.Trim().Split(" "c)(0).ToLowerInvariant()).ToArray())
+        Dim args = SplitCommas(L.GetRange(open + 1, MatchParen(L, open) - open - 1))
+        Dim body = Tokenize("(" & String.Join(vbLf, lines.Where(Function(ln) Not ln.TrimStart().StartsWith("--"))) & ")")
+        Dim result As New List(Of Tok)
+        For Each token In body
+            Dim k As Integer = If(token.Kind = TK.Var, Array.IndexOf(pars, token.Text.ToLowerInvariant()), -1)
+            If k >= 0 AndAlso k < args.Count Then
+                result.Add(New Tok(TK.LParen, "("))
+                result.AddRange(args(k))
+                result.Add(New Tok(TK.RParen, ")"))
+            Else
+                result.Add(token)
+            End If
+        Next
+        Return result
+    End Function
+
     Public Function Rewrite(ByVal src As List(Of Tok), ByVal ctx As IRewriteContext) As String
         Dim L As New List(Of Tok)(src)
         Dim limits As New List(Of KeyValuePair(Of Integer, String))
@@ -454,6 +483,13 @@ Friend Module TSql
                                         L.Insert(nx + 1, New Tok(TK.Str, "'" & typ & "'"))
                                         L.Insert(nx + 2, New Tok(TK.Comma, ","))
                                         L(i) = W("tsql_convert")
+                                    End If
+                                Case Else
+                                    Dim fn As List(Of Tok) = UserFunction(t.Name, L, nx)
+                                    If fn IsNot Nothing Then
+                                        L.RemoveRange(i, MatchParen(L, nx) - i + 1)
+                                        L.InsertRange(i, fn)
+                                        Continue While
                                     End If
                             End Select
                         Else
