@@ -69,3 +69,43 @@ INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UsesBat
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('LogonOnlyValidExternally', 'N', 'Users log on here, not only on the external site');
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UserIdMinLength', '6', 'Shortest user id');
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UserIdMaxLength', '10', 'Longest user id');
+
+-- ParticipantList (030) searches and prescreening: the most rows a participant search returns (055
+-- ParticipantSearch sets it as the row limit; the list trims to it), and whether the prescreen checks for
+-- potential duplicates before saving a new applicant and may copy the applicant's demographics to the match.
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('MAX_SEARCH_ROWS_RETURNED', '500', 'Most rows a participant search returns');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('SHOWDUPPARTICIPANT', 'Y', 'Prescreening shows potential duplicate participants');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('SAVDUPDEMOGRAPHICS', 'Y', 'A chosen duplicate may take the applicant''s household demographics');
+
+-- ParticipantFolder (011) notes: whether a note must name a subject (055 HealthNote.Verify, 061
+-- frmCreateHealthNote; no).
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_INCLUDENOTESSUBJECT', 'N', 'Notes carry a subject');
+
+-- The note types (dictionary NOTETYPE; 055 HealthNote.Verify checks a note's type against it, 061 frmNotes files
+-- notes by these codes): SOAP, general and breastfeeding notes staff write, and system notes the programs write
+-- (hidden: not offered to staff, valid for system notes).
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('NOTETYPE', '0', 'SOAP', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('NOTETYPE', '1', 'General', 2, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('NOTETYPE', '2', 'Breastfeeding', 3, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('NOTETYPE', '3', 'System', 4, 'Y', 'Y', 'Y');
+
+-- The heading of the state's reports (053 BusinessRules.GetReportHeading, 044 CaseLoadReportBase, 059
+-- VendorReportingBase): the rule's DESCRIPTION is the heading.
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('REPORTHEADING', 'Y', 'Test State WIC Program');
+
+-- The ages (in whole years) a member's WIC category must fit (055 Member.Verify / IsWicStatusValidForAge and
+-- DetermineWicStatus, when the prescreen saves a new applicant and when the folder saves a member): a child is 1
+-- through the maximum child age (4 ends the category at the fifth birthday); a pregnant, breastfeeding or
+-- postpartum woman is from the minimum to the maximum woman age.
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('MAXIMUMCHILDAGE', '4', 'Oldest age in years of a WIC child');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('MINIMUMWOMANAGE', '10', 'Youngest age in years of a WIC woman');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('MAXIMUMWOMANAGE', '55', 'Oldest age in years of a WIC woman');
+
+-- ParticipantFolder (011) saving a participant (055 ParticipantManager.SaveParticipant): whether a member's proof
+-- of residency is copied to the other members of the household (SaveResidencyProofforHousehold); no.
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('ENABLECOPYRESIDENCY', 'N', 'Proof of residency is copied to the household');
+
+-- ParticipantFolder (011) Issue Benefits (frmParticipantFolder IssueChecks, 009 CheckPrinter/CheckProcess): whether
+-- the check printer's tray is taken from the printer set-up the state keeps on the server (Y) rather than from the
+-- workstation's default benefit printer; no.
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CHEQUE_PRINTERNAME_TRAY_OVERRIDE', 'N', 'Check printer tray from the state printer set-up');

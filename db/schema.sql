@@ -570,14 +570,6 @@ CREATE TABLE V_RESPONSE_RATE (
     SPANISHCOUNT int NULL
 );
 
--- V_STAFFMEMBER (a view in the product; a table here): Mapping/StaffMemberMapping.vb
-CREATE TABLE V_STAFFMEMBER (
-    USERID varchar(20) NULL,
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    NAME varchar(101) NULL
-);
-
 -- V_SURVEY_COMMENTS (a view in the product; a table here): Mapping/SurveyCommentListItemMapping.vb
 CREATE TABLE V_SURVEY_COMMENTS (
     AGENCYID varchar(3) NULL,
@@ -2745,22 +2737,6 @@ CREATE TABLE EVENTLOG (
     PRIMARY KEY (EVENTLOGID)
 );
 
--- ExceptionLog: WIC/Common/Mapping/ExceptionLogMapping.vb
-CREATE TABLE ExceptionLog (
-    ExceptionLogID int NOT NULL,
-    MachineName varchar(50) NULL,
-    UserName varchar(50) NULL,
-    Message varchar(1000) NULL,
-    FormatedException varchar(5000) NULL,
-    AdditionalText varchar(255) NULL,
-    DataText varchar(255) NULL,
-    CREATEUSERID varchar(20) NULL,
-    CREATEDTTM datetime NULL,
-    MODIFYUSERID varchar(20) NULL,
-    MODIFYDTTM datetime NULL,
-    PRIMARY KEY (ExceptionLogID)
-);
-
 -- HEALTHFACILITY: WIC/Common/Mapping/HealthFacilityMapping.vb
 CREATE TABLE HEALTHFACILITY (
     HEALTHFACILITYID int NOT NULL,
@@ -3872,17 +3848,6 @@ CREATE TABLE EbtAuthorizedUpc (
     PRIMARY KEY (UpcCd, StateCd)
 );
 
--- EBTISSUANCECROSSREF: Mapping/EBTIssuanceCrossRefMapping.vb
-CREATE TABLE EBTISSUANCECROSSREF (
-    EBTISSUANCENBR int NOT NULL,
-    FOODINSTRUMENTSETID int NULL,
-    CREATEUSERID varchar(20) NULL,
-    CREATEDTTM datetime NULL,
-    MODIFYUSERID varchar(20) NULL,
-    MODIFYDTTM datetime NULL,
-    PRIMARY KEY (EBTISSUANCENBR)
-);
-
 -- EDUCATIONCONTACT: Mapping/EducationContactMapping.vb, 055_WICParticipant/src/Mapping/EducationContactMapping.vb
 CREATE TABLE EDUCATIONCONTACT (
     STATEWICID varchar(8) NOT NULL,
@@ -4851,48 +4816,6 @@ CREATE TABLE V_ITEMS_PAID_WITHOUT_ISSUANCE (
     SerialNo varchar(8) NULL,
     PaidDate datetime NULL,
     PaidAmount int NULL
-);
-
--- V_MEMBERINFOS (a view in the product; a table here): Mapping/MemberIssuanceMapping.vb
-CREATE TABLE V_MEMBERINFOS (
-    DELAYEDBLOODWORK varchar(1) NULL,
-    stateWICID varchar(8) NULL,
-    HouseholdId varchar(8) NULL,
-    FirstName varchar(20) NULL,
-    AGENCYID varchar(3) NULL,
-    ClinicId varchar(3) NULL,
-    ISSUANCEFREQUENCY varchar(1) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    WicStatus varchar(1) NULL,
-    CertificationDueDate datetime NULL,
-    ValidCertification varchar(1) NULL,
-    Terminated varchar(1) NULL,
-    HighRisk varchar(1) NULL,
-    WaitListBeginDate datetime NULL,
-    WaitListEndDate datetime NULL,
-    LastCheckLDTU datetime NULL,
-    DateOfBirth datetime NULL,
-    CategoricalIneligibilityDate datetime NULL,
-    CertificationId int NULL,
-    CertStartDate datetime NULL,
-    CertEndDate datetime NULL,
-    CertEffectiveDate datetime NULL,
-    Reasonremoved varchar(1) NULL,
-    AmountBreastFeeding varchar(1) NULL,
-    PregnancyId int NULL,
-    TermReason varchar(50) NULL,
-    CurrentlyBreastfed varchar(1) NULL,
-    BFVERIFIEDDATE datetime NULL,
-    IdentificationProof varchar(2) NULL,
-    ResidencyProof varchar(2) NULL,
-    ACTDELIVDATE datetime NULL,
-    HOMELESSVERIFIEDDATE datetime NULL,
-    PendingProofBenefitIssued varchar(1) NULL,
-    PendingProof varchar(1) NULL,
-    Homeless varchar(1) NULL,
-    FoodPackageIIIVerifiedDate datetime NULL,
-    VOCDOCUMENT varchar(1) NULL
 );
 
 -- V_OUTSTANDINGSETS (a view in the product; a table here): Mapping/FoodInstrumentSetListItemMapping.vb, Mapping/FoodInstrumetSetListItemMapping.vb
@@ -6136,23 +6059,6 @@ CREATE TABLE HOUSEHOLDHISTORY (
     PRIMARY KEY (HOUSEHOLDID)
 );
 
--- HouseholdLock: Mapping/HouseholdLockItemMapping.vb
-CREATE TABLE HouseholdLock (
-    HouseholdLockId int NOT NULL,
-    HouseholdId varchar(8) NULL,
-    StateWicId varchar(8) NULL,
-    LockedBy varchar(20) NULL,
-    MachineId varchar(100) NULL,
-    LockedDttm datetime NULL,
-    Unlockedttm datetime NULL,
-    BenefitsIssuedDttm datetime NULL,
-    CreateUserId varchar(20) NULL,
-    CreateDttm datetime NULL,
-    ModifyUserId varchar(20) NULL,
-    ModifyDttm datetime NULL,
-    PRIMARY KEY (HouseholdLockId)
-);
-
 -- IMMUNIZATIONDOSE: Mapping/ImmunizationDoseItemMapping.vb
 CREATE TABLE IMMUNIZATIONDOSE (
     IMMUNIZATIONDOSEID int NOT NULL,
@@ -7053,23 +6959,6 @@ CREATE TABLE V_AGENCYPROGRAM_LOCATION (
     PRIMARY KEY (AGENCYPROGRAMID)
 );
 
--- V_ALERT (a view in the product; a table here): Mapping/AlertListItemMapping.vb
-CREATE TABLE V_ALERT (
-    ALERTID int NOT NULL,
-    HOUSEHOLDID varchar(8) NULL,
-    STATEWICID varchar(8) NULL,
-    PROTECTED varchar(1) NULL,
-    MESSAGETEXT varchar(4000) NULL,
-    ACTIVEDATE datetime NULL,
-    HOUSEHOLDDISPLAY varchar(1) NULL,
-    FMALERT varchar(1) NULL,
-    UPDATERECORD varchar(1) NULL,
-    MEMBERFIRSTNAME varchar(20) NULL,
-    MEMBERLASTNAME varchar(25) NULL,
-    MEMBERMIDDLEINITIAL varchar(1) NULL,
-    PRIMARY KEY (ALERTID)
-);
-
 -- V_CertificationDueSummaryListItems (a view in the product; a table here): Mapping/CertificationDueSummaryListItemMapping.vb
 CREATE TABLE V_CertificationDueSummaryListItems (
     AgencyId varchar(3) NULL,
@@ -7610,84 +7499,6 @@ CREATE TABLE V_PARTICIPANT_INVESTIGATION_RESULTS (
     PartCYMLastReported int NULL,
     InvestigationCode varchar(2) NULL,
     InvestigationDate datetime NULL
-);
-
--- V_PARTICIPANT_LIST (a view in the product; a table here): Mapping/participantlistitemmapping.vb
-CREATE TABLE V_PARTICIPANT_LIST (
-    STATEWICID varchar(8) NOT NULL,
-    HOUSEHOLDID varchar(8) NULL,
-    LASTNAME varchar(25) NULL,
-    FIRSTNAME varchar(20) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    DATEOFBIRTH datetime NULL,
-    SSN varchar(9) NULL,
-    TERMINATEDDATE datetime NULL,
-    CERTSTARTDATE datetime NULL,
-    CERTIFICATIONDUEDATE datetime NULL,
-    TERMINATED varchar(1) NULL,
-    LASTCHECKLDTU datetime NULL,
-    ISSUANCEFREQUENCY varchar(135) NULL,
-    ONPREMISESDTTM datetime NULL,
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    CERTIFICATIONID int NULL,
-    CERTTERMREASON varchar(1) NULL,
-    CERTEFFECTIVEDATE datetime NULL,
-    CERTENDDATE datetime NULL,
-    WICSTATUS varchar(20) NULL,
-    GENDER varchar(135) NULL,
-    RACEETHNICITY varchar(3) NULL,
-    MOTHERFIRSTNAME varchar(20) NULL,
-    MOTHERMIDDLEINITIAL varchar(1) NULL,
-    MOTHERLASTNAME varchar(25) NULL,
-    AUTHREPLASTNAME varchar(25) NOT NULL,
-    AUTHREPFIRSTNAME varchar(25) NOT NULL,
-    AUTHREPMIDDLEINITIAL varchar(20) NOT NULL,
-    ADDRESS varchar(50) NULL,
-    EXTERNALID varchar(30) NOT NULL,
-    MidCertDueDate datetime NULL,
-    MidCertCompleteDate datetime NULL,
-    ONSITECLNID varchar(9) NULL,
-    DuplicateOf varchar(8) NULL,
-    PRIMARY KEY (STATEWICID, AUTHREPLASTNAME, AUTHREPFIRSTNAME, AUTHREPMIDDLEINITIAL, EXTERNALID)
-);
-
--- V_PARTICIPANT_WITH_APPTS (a view in the product; a table here): Mapping/participantlistitemwithapptsmapping.vb
-CREATE TABLE V_PARTICIPANT_WITH_APPTS (
-    STATEWICID varchar(8) NOT NULL,
-    HOUSEHOLDID varchar(8) NULL,
-    LASTNAME varchar(25) NULL,
-    FIRSTNAME varchar(20) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    DATEOFBIRTH datetime NULL,
-    TERMINATEDDATE datetime NULL,
-    CERTSTARTDATE datetime NULL,
-    CERTIFICATIONDUEDATE datetime NULL,
-    TERMINATED varchar(1) NULL,
-    LASTCHECKLDTU datetime NULL,
-    ISSUANCEFREQUENCY varchar(135) NULL,
-    ONPREMISESDTTM datetime NULL,
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    CERTIFICATIONID int NULL,
-    CERTTERMREASON varchar(1) NULL,
-    CERTEFFECTIVEDATE datetime NULL,
-    CERTENDDATE datetime NULL,
-    WICSTATUS varchar(20) NULL,
-    GENDER varchar(135) NULL,
-    APPOINTMENTID int NULL,
-    APPOINTMENTDATE datetime NULL,
-    APPOINTMENTTYPE varchar(50) NULL,
-    RESOURCENAME varchar(50) NULL,
-    SSN varchar(9) NULL,
-    APPOINTMENTTIME varchar(4) NULL,
-    PANNUMBER varchar(20) NULL,
-    AppointmentKept varchar(1) NULL,
-    AUTHREPLASTNAME varchar(25) NOT NULL,
-    AUTHREPFIRSTNAME varchar(20) NOT NULL,
-    AUTHREPMIDDLEINITIAL varchar(1) NOT NULL,
-    DuplicateOf varchar(8) NULL,
-    PRIMARY KEY (STATEWICID, AUTHREPLASTNAME, AUTHREPFIRSTNAME, AUTHREPMIDDLEINITIAL)
 );
 
 -- V_PendingCertifications (a view in the product; a table here): Mapping/PendingCertificationListItemMapping.vb
@@ -10714,3 +10525,537 @@ CREATE TABLE CheckLayout (
     ModifyDttm datetime NULL,
     PRIMARY KEY (LayoutID)
 );
+
+-- VendorCertificationSteps: the authorization (certification) steps a vendor's application goes through, kept in
+-- Authorization Steps (064 frmVendorCertificationSteps, 059 VendorManager.SaveVendorCertificationSteps, whose INSERT,
+-- UPDATE and DELETE name these columns). A step is completed by an event (IsFollowup 'N') or a follow-up activity
+-- (IsFollowup 'Y') of type EventTypeID; steps of the follow-up type CertificationStep (66) are completed by hand
+-- (064 frmGenericVendorCertificationStep). Active is 'Y'/'N'. StepID is an identity in the product (the code
+-- inserts without it and reads the new ids back); here SQLite's INTEGER PRIMARY KEY numbers it.
+CREATE TABLE VendorCertificationSteps (
+    StepID INTEGER PRIMARY KEY,
+    Active varchar(1) NULL,
+    EventTypeID int NULL,
+    IsFollowup varchar(1) NULL,
+    Priority int NULL,
+    Description varchar(100) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL
+);
+
+-- CustomFollowupActivities: the step and date of a hand-completed certification step, one row per follow-up
+-- activity of type CertificationStep (059 VendorManager.SaveCustomActivity writes it, GetCustomActivity reads it
+-- joined to VendorCertificationSteps).
+CREATE TABLE CustomFollowupActivities (
+    FOLLOWUPACTIVITYID int NOT NULL,
+    StepID int NULL,
+    DateCompleted datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    PRIMARY KEY (FOLLOWUPACTIVITYID)
+);
+
+-- VendorCompletedCertificationSteps: which vendor completed which certification step, by which event or follow-up
+-- activity (EventFollowupID with IsFollowup 'N'/'Y') and on what date. Written by the procedure
+-- SaveCompletedVendorCertificationStep (059 VendorManager.SaveEvent/SaveFollowupActivity/SaveOccurence), removed by
+-- DeleteCompletedCertificationStep, read by GetVendorCertificationSteps (the vendor folder's Authorization Steps
+-- list) and uspGetVendorCertificationSteps (InUse).
+CREATE TABLE VendorCompletedCertificationSteps (
+    VendorID varchar(6) NOT NULL,
+    StepID int NOT NULL,
+    EventFollowupID int NOT NULL,
+    IsFollowup varchar(1) NOT NULL,
+    DateCompleted datetime NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    PRIMARY KEY (EventFollowupID, IsFollowup, StepID)
+);
+
+-- ======== ParticipantFolder (011) household alerts
+-- V_ALERT: 055 Mapping/AlertListItemMapping.vb (ParticipantManager.GetHouseholdAlerts, GetParticipantWithAlerts;
+-- the folder's alert pop-up and Manage Alerts, 011 frmHouseholdAlerts). In the product a view: the alerts (ALERT)
+-- with the first, last and middle name of the member each is about (none for an alert of the household alone).
+-- Made a table earlier in this file; replaced here by the view, so alerts saved in ALERT show at once.
+CREATE VIEW V_ALERT AS
+SELECT a.ALERTID, a.HOUSEHOLDID, a.STATEWICID, a.PROTECTED, a.MESSAGETEXT, a.ACTIVEDATE, a.HOUSEHOLDDISPLAY,
+       a.FMALERT, a.UPDATERECORD, m.FIRSTNAME AS MEMBERFIRSTNAME, m.LASTNAME AS MEMBERLASTNAME,
+       m.MIDDLEINITIAL AS MEMBERMIDDLEINITIAL
+FROM ALERT a
+LEFT JOIN MEMBER m ON m.STATEWICID = a.STATEWICID;
+
+-- ======== ParticipantList (030): search, on-site list and folder opening against the clinic's local database
+-- MEMBER.ONSITECLNID: the "agency-clinic" location (e.g. '010-011') where the member was marked on site. 062
+-- frmParticipantOnSite and 030 frmOnSiteGroup pass it to ParticipantManager.ToggleOnSite (uspToggleHouseholdOnsite
+-- stores it), ParticipantSearch.ClearOnSiteList clears ONPREMISESDTTM by it, the list keeps the on-site rows of
+-- its own clinic by it (participantlistitemmapping.vb, OnsiteListItemMapping.vb).
+ALTER TABLE MEMBER ADD ONSITECLNID varchar(9) NULL;
+
+-- V_PARTICIPANT_LIST (Mapping/participantlistitemmapping.vb; 055 ParticipantSearch: the clinic, agency, statewide
+-- and on-site searches and SearchForDuplicates): one row per member with the household's address and authorized
+-- representative; issuance frequency and gender as their REFERENCEDICTIONARY descriptions (ISSUEFREQ, GENDER),
+-- the WIC status as its WICSTATUS description. The certification's dates are the member's (CERTSTARTDATE,
+-- CERTIFICATIONDUEDATE; the prescreen puts the member's due date in the list item's CertEndDate); this database
+-- has no certification, mid-certification or duplicate-investigation table, so CERTTERMREASON, MidCertDueDate,
+-- MidCertCompleteDate and DuplicateOf are empty. Replaces the placeholder table of that name above.
+-- V_PARTICIPANT_WITH_APPTS (Mapping/participantlistitemwithapptsmapping.vb; ParticipantSearch.SearchDailyAppointments,
+-- which filters APPOINTMENTDATE to one day): the participant list's columns with each appointment of the member
+-- (APPOINTMENT by STATEWICID, or a household appointment without a member), its type (APPOINTMENTTYPE.DESCRIPTION),
+-- resource (APPOINTMENTRESOURCE.NAME), time and kept flag. PANNUMBER is empty (no EBT card table here).
+-- Replaces the placeholder table of that name above.
+-- V_ONSITE_ALLMEMBERS (Mapping/OnsiteListItemMapping.vb; ParticipantSearch.GetOnsiteList with showAllMembers,
+-- filtered by ONSITECLNID 'agency-clinic' and AGENCYID): every member marked on site (ONPREMISESDTTM set), with
+-- "LASTNAME, FIRSTNAME MI" as MEMBERNAME, the household's migrant flag and whether a bloodwork result was delayed.
+CREATE VIEW V_ONSITE_ALLMEMBERS AS
+SELECT m.STATEWICID, m.HOUSEHOLDID,
+       COALESCE(m.LASTNAME, '') + ', ' + COALESCE(m.FIRSTNAME, '') + ' ' + COALESCE(m.MIDDLEINITIAL, '') AS MEMBERNAME,
+       m.DATEOFBIRTH, m.SERVICESITEID AS CLINICID, m.AGENCYID, m.VALIDCERTIFICATION, m.WICSTATUS, h.MIGRANT,
+       CASE WHEN EXISTS (SELECT 1 FROM BLOODWORK b WHERE b.STATEWICID = m.STATEWICID AND b.DELAYEDBLOODWORK = 'Y') THEN 'Y' ELSE 'N' END AS DELAYEDBLOODWORK,
+       m.LASTCHECKLDTU, m.CERTIFICATIONDUEDATE, m.CERTSTARTDATE, m.ONPREMISESDTTM AS OnPremisesDtTm, m.ONSITECLNID
+FROM MEMBER m
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+WHERE m.ONPREMISESDTTM IS NOT NULL;
+
+-- V_ONSITE_OLDESTMEMBERS (the same mapping; GetOnsiteList without showAllMembers): one row per household on site
+-- at a location: its oldest member there (earliest DATEOFBIRTH, then lowest STATEWICID).
+CREATE VIEW V_ONSITE_OLDESTMEMBERS AS
+SELECT o.* FROM V_ONSITE_ALLMEMBERS o
+WHERE NOT EXISTS (SELECT 1 FROM V_ONSITE_ALLMEMBERS x
+                  WHERE x.HOUSEHOLDID = o.HOUSEHOLDID AND x.ONSITECLNID = o.ONSITECLNID
+                    AND (x.DATEOFBIRTH < o.DATEOFBIRTH OR (x.DATEOFBIRTH = o.DATEOFBIRTH AND x.STATEWICID < o.STATEWICID)));
+
+-- MIDCERTIFICATION: the mid-certification assessments (MCA) of certifications, one row per assessment; read and
+-- written only through procedures (055 ParticipantManager: uspGetMidCertAssessment reads it into a
+-- MidCertificationAssessment when the folder loads a participant, uspCreateMidCertificationRecord and
+-- uspUpdateMidCertificationAssessment write it; ids from GetNextValue key code 'MidCertification'). Its guided
+-- script steps are CertHistory rows with this MidCertificationID.
+CREATE TABLE MIDCERTIFICATION (
+    MidCertificationID int NOT NULL,
+    CertificationID int NULL,
+    DueDate datetime NULL,
+    StartUserID varchar(20) NULL,
+    StartDate datetime NULL,
+    CompletedUserID varchar(20) NULL,
+    CompletedDate datetime NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDTTM datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDTTM datetime NULL,
+    PRIMARY KEY (MidCertificationID)
+);
+
+-- EBTFOODCATSUBCATEGORY: the EBT food categories and subcategories (050 EbtCategories.LoadCatSubcats/SaveCatSubcats,
+-- NationalUPCFile.SaveCatSubcatData, 059 EbtManager); codes are the key, the descriptions and unit are the
+-- processor's, Active 'N' takes a pair out of use (NULL reads as 'Y').
+CREATE TABLE EBTFOODCATSUBCATEGORY (
+    FOODCATEGORYCD varchar(2) NOT NULL,
+    FOODSUBCATEGORYCD varchar(3) NOT NULL,
+    FOODCATDESCRIPTION varchar(50) NULL,
+    FOODSUBCATDESCRIPTION varchar(50) NULL,
+    UNITOFMEASURECD varchar(6) NULL,
+    SUBCATSHORTDESCRIPTION varchar(42) NULL,
+    COMMENT varchar(50) NULL,
+    Active varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODCATEGORYCD, FOODSUBCATEGORYCD)
+);
+
+-- EBTUPCAPLTYPE: the approved product list types of each authorized UPC (050 NationalUPCFile, FoodInstrumentsManager
+-- UPC saves, FoodInstrumentsManager.Agent); EBTUPCAPLTYPEHISTORY and EBTAUTHORIZEDUPCHISTORY: the copies
+-- NationalUPCFile.BackupExisting... saves before a national UPC load (SAVEDDTTM one per backup), which
+-- CleanUp...History trims to the last three and Restore...Data copies back.
+CREATE TABLE EBTUPCAPLTYPE (
+    UPCCD varchar(20) NOT NULL,
+    STATECD varchar(2) NOT NULL,
+    APLTYPE varchar(10) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (UPCCD, STATECD, APLTYPE)
+);
+CREATE TABLE EBTUPCAPLTYPEHISTORY (
+    UPCCD varchar(20) NOT NULL,
+    STATECD varchar(2) NOT NULL,
+    APLTYPE varchar(10) NOT NULL,
+    SAVEDDTTM datetime NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (UPCCD, STATECD, APLTYPE, SAVEDDTTM)
+);
+CREATE TABLE EBTAUTHORIZEDUPCHISTORY (
+    UPCCD varchar(20) NOT NULL,
+    SAVEDDTTM datetime NOT NULL,
+    STATECD varchar(2) NOT NULL,
+    UPCDESCRIPTION varchar(40) NULL,
+    UNITOFMEASURECD varchar(6) NULL,
+    UPCPACKAGESIZEUNITS decimal(18,2) NULL,
+    QUANTITY decimal(18,2) NULL,
+    ALLOWABLE varchar(1) NULL,
+    STARTDATE datetime NULL,
+    ENDDATE datetime NULL,
+    PLUIND varchar(1) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    FOODCATEGORYCD varchar(2) NULL,
+    FOODSUBCATEGORYCD varchar(3) NULL,
+    BENEFITUNIT varchar(255) NULL,
+    ITEMPRICE decimal(18,2) NULL,
+    PRICETYPE varchar(255) NULL,
+    CARDACCEPTORIDENTIFICATIONCODE varchar(255) NULL,
+    PURCHASEINDICATOR int NULL,
+    UPCPLUDATALENGTH varchar(255) NULL,
+    REBATEITEM varchar(255) NULL,
+    SHORTPRODUCTDESCRIPTION varchar(255) NULL,
+    PRODUCTSTATUS varchar(255) NULL,
+    PRESCRIPTIONREQUIRED varchar(1) NULL,
+    MANUALAUTHORIZATIONFLAG varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (UPCCD, STATECD, SAVEDDTTM)
+);
+
+-- EBTPENDING_*: EBT issuances the processor has not yet accepted (050 EBTIssuance.LogAsEBTPending/ClearAsEBTPending/
+-- IsHouseholdPending..., the CreateInsert(IsTempEBTSave) of FoodInstrumentSet, FoodInstrument, FoodInstrumentItem,
+-- FoodInstruments (item details) and ComplianceBuyFI; 055 EBTBenefitMessage.LogAsEBTPending and
+-- ParticipantManager.GetPendingEBTHouseHolds/ResolveEBTPending, which moves an accepted set into the food
+-- instrument tables). EBTPENDING_HOUSEHOLDS: one row per household and set left pending, ERRORCODE the
+-- EBTBenefitMessageMode of the pending action (a pending void is 7 with set 0), so it has no key.
+CREATE TABLE EBTPENDING_HOUSEHOLDS (
+    HOUSEHOLDID varchar(8) NULL,
+    STATEWICID varchar(9) NULL,
+    FOODINSTRUMENTSETID int NULL,
+    EBTISSUANCENBR int NULL,
+    ERRORCODE varchar(10) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL
+);
+CREATE TABLE EBTPENDING_FOODINSTRUMENTSET (
+    FOODINSTRUMENTSETID int NOT NULL,
+    STATEWICID varchar(9) NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    WICSTATUS varchar(2) NULL,
+    ISSUEDDATE datetime NULL,
+    PARTICIPATIONDATE varchar(255) NULL,
+    FIRSTUSEDATE datetime NULL,
+    LASTUSEDATE datetime NULL,
+    PACKAGESIZE varchar(1) NULL,
+    OVERRIDEREASON varchar(1) NULL,
+    COMPLIANCEBUY varchar(1) NULL,
+    MAILED varchar(1) NULL,
+    PRIORITY varchar(1) NULL,
+    SUBPRIORITY varchar(1) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    AMOUNTBREASTFED varchar(1) NULL,
+    PRINTEDFDTU datetime NULL,
+    CycleAdjust varchar(1) NULL,
+    Added varchar(1) NULL,
+    Replacement varchar(1) NULL,
+    PRIMARY KEY (FOODINSTRUMENTSETID)
+);
+CREATE TABLE EBTPENDING_FOODINSTRUMENT (
+    FOODINSTRUMENTID int NOT NULL,
+    FOODINSTRUMENTSETID int NULL,
+    PROGRAMCODE varchar(1) NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    SERIALNO varchar(8) NULL,
+    ISSUEDCODE varchar(1) NULL,
+    REBATE varchar(1) NULL,
+    PHARMACYALLOWED varchar(1) NULL,
+    VOIDEDDATE datetime NULL,
+    VOIDREASON varchar(1) NULL,
+    REPORTEDSTOLENDATE datetime NULL,
+    REPORTEDLOSTDATE datetime NULL,
+    EXPIRATIONDATE datetime NULL,
+    STAFFIDVOIDSTOLEN varchar(10) NULL,
+    FOODINSTRUMENTTYPE varchar(5) NULL,
+    OBLIGATIONAMT decimal(18,2) NULL,
+    PRESENTMENTAMT decimal(18,2) NULL,
+    PAIDAMT decimal(18,2) NULL,
+    PAIDDATE datetime NULL,
+    REJECTED varchar(1) NULL,
+    RECONCILED varchar(1) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    VENDORID varchar(6) NULL,
+    PEERGROUP int NULL,
+    FOODINSTRUMENTESIGNID int NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRINTEDAMOUNT decimal(18,2) NULL,
+    ShipTo varchar(1) NULL,
+    ShipToAddress varchar(50) NULL,
+    ShipToCity varchar(30) NULL,
+    ShipToStateCD varchar(2) NULL,
+    ShipToZIPCode varchar(9) NULL,
+    Reprint varchar(1) NULL,
+    PRIMARY KEY (FOODINSTRUMENTID)
+);
+CREATE TABLE EBTPENDING_FOODINSTRUMENTITEM (
+    FOODINSTRUMENTID int NOT NULL,
+    DISTRIBUTIONITEMID int NOT NULL,
+    ITEMQUANTITY decimal(18,2) NULL,
+    FOODITEMID int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FOODINSTRUMENTID, DISTRIBUTIONITEMID)
+);
+CREATE TABLE EBTPENDING_FOODINSTRUMENTITEMDETAIL (
+    DETAILITEMID int NOT NULL,
+    FOODINSTRUMENTID int NULL,
+    FOODCATEGORYCD varchar(2) NULL,
+    FOODSUBCATEGORYCD varchar(3) NULL,
+    DISTRIBUTIONITEMID int NULL,
+    ITEMQUANTITY decimal(18,2) NULL,
+    TRANSACTIONTYPEID varchar(10) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (DETAILITEMID)
+);
+CREATE TABLE EBTPENDING_COMPLIANCEBUYFI (
+    COMPLIANCEBUYFIID int NOT NULL,
+    COMPLIANCEBUYID int NULL,
+    FoodInstrumentId int NULL,
+    VENDORID varchar(6) NULL,
+    PROGRAMCODE varchar(1) NULL,
+    DeliverySystemType varchar(8) NULL,
+    SerialNo varchar(20) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (COMPLIANCEBUYFIID)
+);
+
+-- DuplicateParticipantConfiguration: the state's tests for potential duplicate participants (055
+-- ParticipantManager.GetDuplicatePartCriteria, read into dsDuplicateParticipantConfiguration by column name and
+-- used by DuplicatePartList): FieldCriteriaID is the column ordinal of the test's field in
+-- uspGetDuplicateParticipantData, DataType 'String'/'Date'/'Numeric', TypeOfCompare 'Exact'/'Soundex'/
+-- 'Double Metaphone', IncludeInDisplay and IncludeInCompare 'Y'/'N'. No rows: no tests, no duplicate search.
+CREATE TABLE DuplicateParticipantConfiguration (
+    FieldCriteriaID int NOT NULL,
+    DisplayName varchar(50) NULL,
+    TableName varchar(50) NULL,
+    ColumnName varchar(50) NULL,
+    DataType varchar(20) NULL,
+    IncludeInDisplay varchar(1) NULL,
+    SortOrder int NULL,
+    IncludeInCompare varchar(1) NULL,
+    CharacterMatchLimit int NULL,
+    DateMatchVariance int NULL,
+    RemoveSpacesAndSpecial varchar(1) NULL,
+    TypeOfCompare varchar(20) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (FieldCriteriaID)
+);
+
+-- GRANTEE: the grantees that agencies are grouped under (022 SystemManager.GetGrantee/SaveGrantee, GRANTEECLINIC);
+-- SaveGrantee inserts a name only, so GRANTEEID is an IDENTITY column.
+CREATE TABLE GRANTEE (
+    GRANTEEID int IDENTITY(1,1) NOT NULL,
+    NAME varchar(50) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (GRANTEEID)
+);
+
+-- EBTCONNECTIONINFO: the EBT processor's settings by NAME (052 QUALATIAConnectionInfo.LoadConnectionInfo; the batch
+-- files' CatSubcatLastTransmitDate and APLLastTransmitDate, which GetQUALATIACatSubcatExportList and
+-- GetJPMAPLExportList read; JPMWICActivityImport's SEBT_ProfileNum).
+CREATE TABLE EBTCONNECTIONINFO (
+    NAME varchar(50) NOT NULL,
+    VALUE varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (NAME)
+);
+
+-- EBTWICACTIVITY: the EBT processor's WIC activity records, loaded from its activity file (052 JPMWICActivityImport,
+-- which numbers them max + 1); uspGetEBTReconciliationData reads the ones carrying an issuance number.
+CREATE TABLE EBTWICACTIVITY (
+    EbtWicActivityID int NOT NULL,
+    HouseholdID varchar(15) NULL,
+    ClinicID varchar(11) NULL,
+    TransactionCd varchar(8) NULL,
+    ActivityDateTime datetime NULL,
+    ResponseCd varchar(8) NULL,
+    CreditDebitIndicator varchar(2) NULL,
+    ClaimAmount decimal(18,2) NULL,
+    PaidAmount decimal(18,2) NULL,
+    PaidDate varchar(8) NULL,
+    VendorID varchar(7) NULL,
+    PeerGroupID int NULL,
+    POSID varchar(15) NULL,
+    CardEntry varchar(1) NULL,
+    AuthorizationCd varchar(8) NULL,
+    UniqueIssuanceNr varchar(20) NULL,
+    Category varchar(2) NULL,
+    SubCategory varchar(3) NULL,
+    Quantity decimal(18,2) NULL,
+    OriginalIssuanceNr varchar(20) NULL,
+    PAN varchar(19) NULL,
+    CreateuserID varchar(20) NULL,
+    CreateDate datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDate datetime NULL,
+    ActivityFileName varchar(255) NULL,
+    PRIMARY KEY (EbtWicActivityID)
+);
+
+-- ExceptionLog and EBTISSUANCECROSSREF again, their keys now IDENTITY columns as on SQL Server: the exception
+-- logger (046 ExceptionLogMapping, ExceptionLogID DB_AutoIncrement) inserts without the key and reads it back
+-- with @@Identity, and 050 EBTIssuance.GetNewIssuanceID inserts a cross-reference row to be given its
+-- EBTISSUANCENBR. (The stand-in makes such a column the table's rowid.)
+CREATE TABLE ExceptionLog (
+    ExceptionLogID int IDENTITY(1,1) NOT NULL,
+    MachineName varchar(50) NULL,
+    UserName varchar(50) NULL,
+    Message varchar(1000) NULL,
+    FormatedException varchar(5000) NULL,
+    AdditionalText varchar(255) NULL,
+    DataText varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ExceptionLogID)
+);
+CREATE TABLE EBTISSUANCECROSSREF (
+    EBTISSUANCENBR int IDENTITY(1,1) NOT NULL,
+    FOODINSTRUMENTSETID int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EBTISSUANCENBR)
+);
+
+-- V_PARTICIPANT_LIST and V_PARTICIPANT_WITH_APPTS again (they supersede the two definitions in the
+-- "ParticipantList (030)" block above, which took the certification's dates from MEMBER): the member's current
+-- certification is CERTCONTACT (055 Mapping/CertificationMapping.vb) by MEMBER.CERTIFICATIONID, which gives
+-- CERTTERMREASON, CERTEFFECTIVEDATE and CERTENDDATE; CERTSTARTDATE and CERTIFICATIONDUEDATE stay the member's.
+-- This database has no mid-certification or duplicate-investigation table, so MidCertDueDate, MidCertCompleteDate
+-- and DuplicateOf are empty.
+CREATE VIEW V_PARTICIPANT_LIST AS
+SELECT m.STATEWICID, m.HOUSEHOLDID, m.LASTNAME, m.FIRSTNAME, m.MIDDLEINITIAL, m.DATEOFBIRTH, m.SSN,
+       m.TERMINATEDDATE, m.CERTSTARTDATE, m.CERTIFICATIONDUEDATE, m.TERMINATED, m.LASTCHECKLDTU,
+       COALESCE(fq.DESCRIPTION, m.ISSUANCEFREQUENCY) AS ISSUANCEFREQUENCY, m.ONPREMISESDTTM, m.AGENCYID,
+       m.SERVICESITEID, m.CERTIFICATIONID, c.CERTTERMREASON, c.CERTEFFECTIVEDATE, c.CERTENDDATE,
+       COALESCE(ws.Description, m.WICSTATUS) AS WICSTATUS, COALESCE(g.DESCRIPTION, m.GENDER) AS GENDER,
+       m.RACEETHNICITY, m.MOTHERFIRSTNAME, m.MOTHERMIDDLEINITIAL, m.MOTHERLASTNAME,
+       COALESCE(h.AUTHREPLASTNAME, '') AS AUTHREPLASTNAME, COALESCE(h.AUTHREPFIRSTNAME, '') AS AUTHREPFIRSTNAME,
+       COALESCE(h.AUTHREPMIDDLEINITIAL, '') AS AUTHREPMIDDLEINITIAL, h.ADDRESS, COALESCE(m.EXTERNALID, '') AS EXTERNALID,
+       CAST(NULL AS datetime) AS MidCertDueDate, CAST(NULL AS datetime) AS MidCertCompleteDate, m.ONSITECLNID,
+       CAST(NULL AS varchar(8)) AS DuplicateOf
+FROM MEMBER m
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN CERTCONTACT c ON c.CERTIFICATIONID = m.CERTIFICATIONID
+LEFT JOIN REFERENCEDICTIONARY fq ON fq.CATEGORY = 'ISSUEFREQ' AND fq.EXTERNALID = m.ISSUANCEFREQUENCY
+LEFT JOIN REFERENCEDICTIONARY g ON g.CATEGORY = 'GENDER' AND g.EXTERNALID = m.GENDER
+LEFT JOIN WICSTATUS ws ON ws.WICSTATUS = m.WICSTATUS;
+
+CREATE VIEW V_PARTICIPANT_WITH_APPTS AS
+SELECT p.STATEWICID, p.HOUSEHOLDID, p.LASTNAME, p.FIRSTNAME, p.MIDDLEINITIAL, p.DATEOFBIRTH, p.TERMINATEDDATE,
+       p.CERTSTARTDATE, p.CERTIFICATIONDUEDATE, p.TERMINATED, p.LASTCHECKLDTU, p.ISSUANCEFREQUENCY, p.ONPREMISESDTTM,
+       p.AGENCYID, p.SERVICESITEID, p.CERTIFICATIONID, p.CERTTERMREASON, p.CERTEFFECTIVEDATE, p.CERTENDDATE,
+       p.WICSTATUS, p.GENDER, a.APPOINTMENTID, a.APPOINTMENTDATE, t.DESCRIPTION AS APPOINTMENTTYPE,
+       r.NAME AS RESOURCENAME, p.SSN, a.APPOINTMENTTIME, CAST(NULL AS varchar(20)) AS PANNUMBER,
+       a.APPOINTMENTKEPT AS AppointmentKept, p.AUTHREPLASTNAME, p.AUTHREPFIRSTNAME, p.AUTHREPMIDDLEINITIAL, p.DuplicateOf
+FROM V_PARTICIPANT_LIST p
+INNER JOIN APPOINTMENT a ON a.STATEWICID = p.STATEWICID OR (a.STATEWICID IS NULL AND a.HOUSEHOLDID = p.HOUSEHOLDID)
+LEFT JOIN APPOINTMENTTYPE t ON t.APPOINTMENTTYPEID = a.APPOINTMENTTYPEID
+LEFT JOIN APPOINTMENTRESOURCE r ON r.APPOINTMENTRESOURCEID = a.APPOINTMENTRESOURCEID;
+
+-- HouseholdLock: the benefit issuance locks of households (055 ParticipantManager.CheckForHouseholdLock /
+-- CreateHouseholdLock / UnlockHousehold, the folder's Issue Benefits (011 frmParticipantFolder IssueChecks) and
+-- the certification (045 frmCertifyApplicant); batch issuance locks and unlocks by BatchIssueID). Made above from
+-- the mapping (HouseholdLockItemMapping, used by no code, which spells the unlock column Unlockedttm); replaced here
+-- by the table the code's SQL writes and reads: the id is given by the database on insert (an identity in the
+-- product), UnlockedDttm NULL marks a lock still held, and the batch it was taken for.
+CREATE TABLE HouseholdLock (
+    HouseholdLockId INTEGER PRIMARY KEY,
+    HouseholdId varchar(8) NULL,
+    StateWicId varchar(8) NULL,
+    LockedBy varchar(20) NULL,
+    MachineId varchar(100) NULL,
+    LockedDttm datetime NULL,
+    UnlockedDttm datetime NULL,
+    BenefitsIssuedDttm datetime NULL,
+    CreateUserId varchar(20) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserId varchar(20) NULL,
+    ModifyDttm datetime NULL,
+    BatchIssueID int NULL
+);
+
+-- ======== ParticipantFolder (011) Issue Benefits
+-- V_MEMBERINFOS: 050 Mapping/MemberIssuanceMapping.vb (FoodInstrumentsManager.GetMemberIssuances, which 009
+-- CheckProcess.GetMembersInfos calls when Issue Benefits opens, 009 frmChecksIssuance, and batch issuance). In the
+-- product a view: one row per member (MEMBER) with what benefit issuance weighs: the member's current certification
+-- (CERTCONTACT of MEMBER.CERTIFICATIONID: its dates, the reason the member was removed (CERTTERMREASON) and its
+-- description (dictionary TERMREASON), its pregnancy, and the delivery date of its postpartum record), the
+-- breastfeeding of an infant or child (CHILD), the household's homelessness (HOUSEHOLD), whether the latest blood
+-- work was delayed (BLOODWORK) and whether proof of income is still pending at the latest income screening
+-- (INCOMECONTACT). Made a table earlier in this file; replaced here by the view.
+CREATE VIEW V_MEMBERINFOS AS
+SELECT (SELECT b.DELAYEDBLOODWORK FROM BLOODWORK b WHERE b.STATEWICID = m.STATEWICID
+        ORDER BY b.RESULTDATE DESC LIMIT 1) AS DELAYEDBLOODWORK,
+       m.STATEWICID AS stateWICID, m.HOUSEHOLDID AS HouseholdId, m.FIRSTNAME AS FirstName, m.AGENCYID AS AGENCYID,
+       m.SERVICESITEID AS ClinicId, m.ISSUANCEFREQUENCY AS ISSUANCEFREQUENCY, m.LASTNAME AS LastName,
+       m.MIDDLEINITIAL AS MiddleInitial, m.WICSTATUS AS WicStatus, m.CERTIFICATIONDUEDATE AS CertificationDueDate,
+       m.VALIDCERTIFICATION AS ValidCertification, m.TERMINATED AS Terminated, m.HIGHRISK AS HighRisk,
+       m.WAITLISTBEGINDATE AS WaitListBeginDate, m.WAITLISTENDDATE AS WaitListEndDate, m.LASTCHECKLDTU AS LastCheckLDTU,
+       m.DATEOFBIRTH AS DateOfBirth, m.CATEGORICALINELIGIBILITYDATE AS CategoricalIneligibilityDate,
+       m.CERTIFICATIONID AS CertificationId, c.CERTSTARTDATE AS CertStartDate, c.CERTENDDATE AS CertEndDate,
+       c.CERTEFFECTIVEDATE AS CertEffectiveDate, c.CERTTERMREASON AS Reasonremoved,
+       ch.AMOUNTBREASTFEEDING AS AmountBreastFeeding, c.PREGNANCYID AS PregnancyId, tr.DESCRIPTION AS TermReason,
+       ch.CURRENTLYBREASTFED AS CurrentlyBreastfed, ch.BFVERIFIEDDATE AS BFVERIFIEDDATE,
+       m.IDENTIFICATIONPROOF AS IdentificationProof, m.RESIDENCYPROOF AS ResidencyProof, pp.ACTDELIVDATE AS ACTDELIVDATE,
+       h.HOMELESSVERIFIEDDATE AS HOMELESSVERIFIEDDATE, m.PENDINGPROOFBENEFITISSUED AS PendingProofBenefitIssued,
+       (SELECT ic.PENDINGPROOF FROM INCOMECONTACT ic WHERE ic.STATEWICID = m.STATEWICID
+        ORDER BY ic.SCREENDATE DESC LIMIT 1) AS PendingProof,
+       h.HOMELESS AS Homeless, m.FOODPACKAGEIIIVERIFIEDDATE AS FoodPackageIIIVerifiedDate, m.VOCDOCUMENT AS VOCDOCUMENT
+FROM MEMBER m
+LEFT JOIN CERTCONTACT c ON c.CERTIFICATIONID = m.CERTIFICATIONID
+LEFT JOIN CHILD ch ON ch.STATEWICID = m.STATEWICID
+LEFT JOIN POSTPARTUM pp ON pp.POSTPARTUMID = c.POSTPARTUMID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN REFERENCEDICTIONARY tr ON tr.CATEGORY = 'TERMREASON' AND tr.EXTERNALID = c.CERTTERMREASON;
+
+-- V_STAFFMEMBER: 022 Mapping/StaffMemberMapping.vb (SystemManager.GetClinicStaffMembers; the participant folder's
+-- demographics tab lists a clinic's staff to pick the member's staff member, 062 ctlDemographics). In the product a
+-- view: each user (USERPROFILE) who holds a role at a clinic's location (USERLOCATIONROLE, LOCATION), with the
+-- clinic and the user's first and last name. Made a table earlier in this file; replaced here by the view.
+CREATE VIEW V_STAFFMEMBER AS
+SELECT DISTINCT u.USERID AS USERID, l.AgencyID AS AGENCYID, l.ServiceSiteID AS SERVICESITEID,
+       RTRIM(IFNULL(u.FIRSTNAME, '')) || ' ' || RTRIM(IFNULL(u.LASTNAME, '')) AS NAME
+FROM USERLOCATIONROLE r
+JOIN LOCATION l ON l.LocationID = r.LOCATIONID
+JOIN USERPROFILE u ON u.USERID = r.USERID;

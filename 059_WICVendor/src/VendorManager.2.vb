@@ -261,7 +261,7 @@ Partial Public Class VendorManager
         Try
             'set the event action date
             Dim d As New ActionDate()
-            d.EventFollowupId = VendorEvent.EventId
+            d.EventFollowupId = VendorEvent.Type
             DBHelper.Load(d)
 
             ' Only a positive day count sets the action date. For example, Days = 30 gives today
@@ -330,7 +330,7 @@ Partial Public Class VendorManager
         Try
             'set the event action date
             Dim d As New ActionDate()
-            d.EventFollowupId = FollowupActivity.FollowUpActivityId
+            d.EventFollowupId = FollowupActivity.Type
             DBHelper.Load(d)
 
             If d.Days > 0 Then
@@ -372,7 +372,7 @@ Partial Public Class VendorManager
             ' A parentID of 0 means a top-level occurrence, so no relationship is written.
             If parentID = 0 Then bnewocc = False
             Dim d As New ActionDate()
-            d.EventFollowupId = EorF.OccurenceID
+            d.EventFollowupId = EorF.Type
             DBHelper.Load(d)
 
             If d.Days > 0 Then

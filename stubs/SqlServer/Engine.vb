@@ -1,8 +1,8 @@
 ' SqlServerStandIn: a plain stand-in of the SQL Server database server for this project's runs and tests.
 ' Engine: runs a T-SQL batch statement by statement on one SQLite connection. It keeps the batch's variables
 ' (DECLARE, SET, SELECT @v = ...), runs IF/ELSE and BEGIN...END, calls procedures from db/procedures/<name>.sql
-' (EXEC), keeps the transaction (BEGIN TRAN, COMMIT, ROLLBACK) and hands every other statement, rewritten, to
-' SQLite, writing rows and counts as TDS tokens.
+' (EXEC), keeps the transaction (BEGIN TRAN, COMMIT, ROLLBACK), runs ALTER INDEX ... REBUILD as REINDEX and hands
+' every other statement, rewritten, to SQLite, writing rows and counts as TDS tokens.
 
 Friend Class Variable
     ''' <summary>The declared T-SQL type in lower case; "" where none was declared.</summary>
@@ -153,6 +153,17 @@ Friend Class Engine
                 sc.Returned = True
             Case "WHILE"
                 Throw New SqlError(40000, "The SQL Server stand-in does not run WHILE loops.")
+            Case "ALTER"
+                If TSql.FirstWord(s, 1) = "INDEX" Then
+                    ' ALTER INDEX ... ON t REBUILD (or REORGANIZE): SQLite keeps its indexes itself, so the
+                    ' statement becomes REINDEX t, which fails, as SQL Server does, when there is no table t.
+                    Dim onAt As Integer = s.FindIndex(Function(t) t.Isw("ON"))
+                    Dim names = s.Skip(onAt + 1).TakeWhile(Function(t) Not t.Isw("REBUILD", "REORGANIZE", "DISABLE", "WITH", "SET")).Where(Function(t) t.IsName).ToList()
+                    If onAt < 0 OrElse names.Count = 0 Then Throw New SqlError(102, "Incorrect syntax near 'INDEX'.")
+                    Query(TSql.Tokenize("REINDEX """ & names.Last().Name.Replace("""", """""") & """"), sc, "REINDEX")
+                Else
+                    Query(s, sc, kw)
+                End If
             Case "SELECT"
                 Dim body = TSql.Rest(s)
                 Dim f As Integer = TSql.NextSig(body, -1)

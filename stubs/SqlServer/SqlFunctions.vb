@@ -325,6 +325,17 @@ Friend Module SqlFunctions
         End Function
     End Class
 
+    ''' <summary>DATALENGTH: the bytes of a value, trailing spaces kept (text counted as varchar, one byte a character).</summary>
+    <SqliteFunction(Name:="datalength", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Public Class FnDataLength
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            If IsNull(args) Then Return DBNull.Value
+            If TypeOf args(0) Is Byte() Then Return CLng(CType(args(0), Byte()).Length)
+            Return CLng(Encoding.Default.GetByteCount(Str(args(0))))
+        End Function
+    End Class
+
     <SqliteFunction(Name:="charindex", Arguments:=-1, FuncType:=FunctionType.Scalar)>
     Public Class FnCharIndex
         Inherits SqliteFunction

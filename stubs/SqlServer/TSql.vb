@@ -1,7 +1,8 @@
 ' SqlServerStandIn: a plain stand-in of the SQL Server database server for this project's runs and tests.
 ' TSql: reads T-SQL into tokens, splits a batch into statements, and rewrites token by token only what SQLite
 ' does not take: owner prefixes (dbo.), [names], TOP n, ISNULL, LEFT/RIGHT, CONVERT and CAST, the date-part
-' argument of DATEADD/DATEDIFF/DATEPART, + on strings, SCOPE_IDENTITY/@@IDENTITY, table hints, INSERT without INTO.
+' argument of DATEADD/DATEDIFF/DATEPART, + on strings, SCOPE_IDENTITY/@@IDENTITY, table hints, INSERT without INTO,
+' and, in CREATE TABLE, an IDENTITY column (made the table's rowid, so SQLite numbers the rows).
 
 Friend Enum TK
     Space
@@ -431,6 +432,21 @@ Friend Module TSql
                         Case Else : Throw New SqlError(137, "Must declare the scalar variable """ & t.Text & """.")
                     End Select
                 Case TK.Word, TK.Quoted
+                    If isCreateTable AndAlso t.Isw("IDENTITY") AndAlso pv >= 0 Then
+                        ' An IDENTITY column (int IDENTITY(1,1)) becomes an INTEGER column that is the table's rowid:
+                        ' a row inserted without it gets the next number, which @@IDENTITY and SCOPE_IDENTITY()
+                        ' read back. That takes the table's one-column primary key on it (PRIMARY KEY (Id)), or,
+                        ' when the table names no primary key, PRIMARY KEY here; a column of a wider primary key
+                        ' is given no number. Seed and increment are not kept: numbers start at 1 and go up by 1.
+                        Dim last As Integer = If(nt IsNot Nothing AndAlso nt.Kind = TK.LParen, MatchParen(L, nx), i)
+                        L.RemoveRange(i, last - i + 1)
+                        Dim typeStart As Integer = If(L(pv).Kind = TK.RParen, PrevSig(L, MatchParenBack(L, pv)), pv)
+                        L.RemoveRange(typeStart, pv - typeStart + 1)
+                        Dim hasKey As Boolean = L.Any(Function(x) x.Isw("PRIMARY"))
+                        L.Insert(typeStart, W(If(hasKey, "INTEGER", "INTEGER PRIMARY KEY")))
+                        i = typeStart + 1
+                        Continue While
+                    End If
                     If t.Name.Equals("dbo", StringComparison.OrdinalIgnoreCase) AndAlso i + 1 < L.Count AndAlso L(i + 1).Kind = TK.Dot Then
                         ' owner prefix: dbo.X and db.dbo.X become X
                         L.RemoveRange(i, 2)

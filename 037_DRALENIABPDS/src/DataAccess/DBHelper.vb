@@ -584,6 +584,8 @@ Protected Sub SetProperties(ByVal oReader As IDataReader, ByRef PO As BusinessOb
          ' Get the data value from the datareader for that column
 
          If oReader.IsDBNull(x) Then
+            ' A type not named below takes its empty value, not the previous column's.
+            value = Nothing
             If fieldMapping.PropertyType = "String" And fieldMapping.DatabaseType = DataType.VarChar Then
                value = ""
             ElseIf fieldMapping.PropertyType = "String" And fieldMapping.DatabaseType = DataType.Numeric Then
