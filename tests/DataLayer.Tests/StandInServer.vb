@@ -22,6 +22,10 @@ Public Class StandInServer
         mProcess = Process.Start(info)
         Dim firstLine As String = mProcess.StandardOutput.ReadLine()
         Port = Integer.Parse(System.Text.RegularExpressions.Regex.Match(firstLine, "127\.0\.0\.1,(\d+)").Groups(1).Value)
+        ' The first connection makes the database from db/schema.sql; it is waited for here, not inside a test.
+        Using warmUp As New System.Data.SqlClient.SqlConnection("Data Source=127.0.0.1," & Port & ";Initial Catalog=WIC;User ID=wic;Password=wic;Connect Timeout=180")
+            warmUp.Open()
+        End Using
     End Sub
 
     ''' <summary>A data-layer helper as the managers make one: SQL Server login, audit user "TESTER".</summary>

@@ -1,0 +1,106 @@
+Imports WIC.Participant
+Imports WIC.ServiceAgents
+Imports WIC.Shared.Security
+
+''' <summary>
+''' Jobs of the Participant Folder (011) done offline through the agents as its windows call them: opening a participant
+''' with its alerts (frmParticipantFolder: GetParticipantWithAlerts), health notes (frmCreateHealthNote: SaveHealthNote;
+''' frmNotes: GetHealthNotes) and the appointment schedule (frmGenerateParticipantAppointmentSchedule:
+''' GetParticipantAppointmentSchedule by member or by household).
+''' </summary>
+Public Class ParticipantFolderJobTests
+    Implements IClassFixture(Of StandInServer)
+
+    Private ReadOnly mServer As StandInServer
+
+    Public Sub New(server As StandInServer)
+        mServer = server
+        mServer.UseAsLocalDatabase()
+        ' Signed in at agency 010, clinic 011.
+        ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim clinic As New WIC.Security.Location
+        clinic.AgencyId = "010"
+        clinic.ClinicId = "011"
+        ApplicationManager.CurrentStaffMember = WIC.Security.StaffMemberFactory.Create(New AuthenticationManager().CurrentUser, New WIC.Security.Roles, clinic)
+    End Sub
+
+    Private Sub Exec(sql As String)
+        mServer.NewHelper().ExecuteNonQuery(sql)
+    End Sub
+
+    ''' <summary>A household with a woman (wicId1, pregnant) and her child (wicId2) at agency 010, clinic 011.</summary>
+    Private Sub AddHousehold(householdId As String, wicId1 As String, wicId2 As String)
+        Exec("INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, STATECD, ZIPCODE, COUNTYCD, LOCALMUNICIPALITYID, LEGALMUNICIPALITYID, HOWHEARDABOUTWIC, MAILADDRESS, MAILCITY, MAILSTATE, MAILZIP, TELEPHONE1, HOUSEHOLDSIZE, LANGUAGE1, LANGUAGEPREFERENCE, HOMELESS, MIGRANT, TANF, FOODSTAMPS, FDPIR, INTERPRETERNEEDED, HOUSEHOLDSMOKING, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES ('" & householdId & "', '5 Elm Street', 'ZZ', '99002', '001', '0001', '0001', '1', '5 Elm Street', 'Capital City', 'ZZ', '99002', '5555550123', 3, 'E', 'E', 'N', 'N', 'N', 'N', 'N', 'N', 'N', 'setup', '2026-01-05', 'N')")
+        AddMember(wicId1, householdId, "Ann", "1995-04-12", "P")
+        AddMember(wicId2, householdId, "Cody", "2024-02-01", "C")
+    End Sub
+
+    Private Sub AddMember(wicId As String, householdId As String, firstName As String, dateOfBirth As String, wicStatus As String)
+        Exec("INSERT INTO MEMBER (STATEWICID, USERID, HOUSEHOLDID, AGENCYID, SERVICESITEID, APPLICATIONDATE, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER, RACEETHNICITY, WICSTATUS, TERMINATED, HIGHRISK, MEDICAID, ISSUANCEFREQUENCY, SSN, EXTERNALID, MEDICALHOMEID, FOLLOWUPTOPIC, CERTIFICATIONID, PENDINGCERTIFICATIONID, FIXEDLOCATIONID, MedicalClinicID, MedicalProviderID, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES ('" & wicId & "', 'clinic1', '" & householdId & "', '010', '011', '2026-01-05', 'Lee', '" & firstName & "', '', '" & dateOfBirth & "', 'F', '1', '" & wicStatus & "', 'N', 'N', 'N', '1', '', '', 0, 0, 0, 0, 0, 0, 0, 'setup', '2026-01-05', 'N')")
+        Exec("INSERT INTO MEMBEROTHINFO (STATEWICID, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ('" & wicId & "', 'N', 'setup', '2026-01-05')")
+    End Sub
+
+    Private Sub AddAlert(alertId As Integer, householdId As String, wicId As String, activeDate As Date, householdDisplay As String)
+        Exec(String.Format("INSERT INTO ALERT (ALERTID, HOUSEHOLDID, STATEWICID, PROTECTED, MESSAGETEXT, ACTIVEDATE, HOUSEHOLDDISPLAY, FMALERT, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ({0}, '{1}', '{2}', 'N', 'Alert {0}', '{3:yyyy-MM-dd}', '{4}', 'N', 'N', 'setup', '2026-01-05')", alertId, householdId, wicId, activeDate, householdDisplay))
+    End Sub
+
+    <Fact>
+    Public Sub TheFolderShowsTheMembersActiveAlertsAndOtherMembersAlertsMarkedForTheHousehold()
+        AddHousehold("10000001", "20000001", "20000002")
+        AddAlert(9001, "10000001", "20000001", Today.AddMonths(6), "N")   ' her own, active
+        AddAlert(9002, "10000001", "20000001", Today, "Y")               ' her own, active through today
+        AddAlert(9003, "10000001", "20000002", Today.AddMonths(6), "Y")   ' her child's, shown to the household
+        AddAlert(9004, "10000001", "20000002", Today.AddMonths(6), "N")   ' her child's only
+        AddAlert(9005, "10000001", "20000001", Today.AddDays(-1), "Y")    ' her own, expired
+
+        Dim participant = Instance.ParticipantServicesAgent().GetParticipantWithAlerts("20000001")
+
+        Assert.Equal("Ann", participant.Member.FirstName)
+        Assert.Equal({9001, 9002, 9003}, participant.AlertListItems.Cast(Of AlertListItem)().Select(Function(a) a.AlertId).OrderBy(Function(i) i))
+    End Sub
+
+    ''' <summary>A note as frmCreateHealthNote fills it in and saves it.</summary>
+    Private Shared Sub SaveNote(wicId As String, typeCode As String, text As String)
+        Dim healthNote As New HealthNote
+        healthNote.StateWicId = wicId
+        healthNote.Text = text
+        healthNote.TypeCode = typeCode
+        healthNote.ApplicationAreaCode = "1"
+        healthNote.UpdateRecordCode = "N"
+        healthNote.CreateUserId = "clinic1"
+        healthNote.CreateDate = Now
+        healthNote.IsProtected = False
+        Instance.ParticipantServicesAgent().SaveHealthNote(healthNote)
+    End Sub
+
+    <Fact>
+    Public Sub AHealthNoteSavedIsReadBackForItsNoteTypes()
+        AddHousehold("10000011", "20000011", "20000012")
+        Dim agent = Instance.ParticipantServicesAgent()
+        SaveNote("20000011", "1", "Discussed iron-rich foods")
+        SaveNote("20000011", "2", "Breastfeeding going well")
+        SaveNote("20000012", "1", "Her child's note")
+
+        ' As frmNotes asks: the checked note types, each followed by a comma.
+        Assert.Equal({"Discussed iron-rich foods"}, agent.GetHealthNotes("20000011", "1,").Cast(Of HealthNote)().Select(Function(n) n.Text))
+        Assert.Equal({"Breastfeeding going well", "Discussed iron-rich foods"}, agent.GetHealthNotes("20000011", "1,2,").Cast(Of HealthNote)().Select(Function(n) n.Text).OrderBy(Function(t) t))
+    End Sub
+
+    <Fact>
+    Public Sub TheAppointmentScheduleIsTheMembersOrTheHouseholds()
+        AddHousehold("10000021", "20000021", "20000022")
+        AddHousehold("10000031", "20000031", "20000032")
+        Exec("INSERT INTO WICSTATUS (WICSTATUS, DESCRIPTION) VALUES ('P', 'Pregnant')")
+        Exec("INSERT INTO WICSTATUS (WICSTATUS, DESCRIPTION) VALUES ('C', 'Child')")
+        Exec("INSERT INTO APPOINTMENTTYPE (APPOINTMENTTYPEID, AGENCYID, DESCRIPTION, SHORTDESCRIPTION) VALUES (1, '010', 'Certification', 'CERT')")
+        Exec("INSERT INTO APPOINTMENTRESOURCE (APPOINTMENTRESOURCEID, AGENCYID, NAME) VALUES (1, '010', 'Nurse')")
+        For Each appt In {Tuple.Create(1, "20000021", "10000021"), Tuple.Create(2, "20000022", "10000021"), Tuple.Create(3, "20000031", "10000031")}
+            Exec(String.Format("INSERT INTO APPOINTMENT (APPOINTMENTID, AGENCYID, SERVICESITEID, APPOINTMENTDATE, APPOINTMENTTIME, APPOINTMENTTYPEID, APPOINTMENTRESOURCEID, STATEWICID, HOUSEHOLDID, DURATION, RESOURCECOLUMN, APPOINTMENTKEPT, CREATEUSERID, CREATEDTTM) VALUES ({0}, '010', '011', '2027-01-1{0}', '0930', 1, 1, '{1}', '{2}', 15, 1, 'N', 'setup', '2026-01-05')", appt.Item1, appt.Item2, appt.Item3))
+        Next
+        Dim calendar = Instance.CalendarServicesAgent()
+
+        Assert.Equal({"20000021"}, calendar.GetParticipantAppointmentSchedule(String.Empty, "20000021").Cast(Of WIC.Calendar.ParticipantScheduleListItem)().Select(Function(s) s.StateWicId))
+        Assert.Equal({"20000021", "20000022"}, calendar.GetParticipantAppointmentSchedule("10000021", String.Empty).Cast(Of WIC.Calendar.ParticipantScheduleListItem)().Select(Function(s) s.StateWicId).OrderBy(Function(s) s))
+    End Sub
+
+End Class

@@ -1,0 +1,80 @@
+Imports WIC.Participant
+Imports WIC.ServiceAgents
+Imports WIC.Shared.Security
+
+''' <summary>
+''' Jobs of the Participant List (030) done offline through the participant agent as its windows call it: registering
+''' an applicant (frmPrescreenApplicant: SearchForDuplicates, SaveApplicant), finding participants (SearchClinic) and
+''' the on-site list (frmParticipantOnSite / frmOnSiteGroup: ToggleOnSite, GetOnSiteList).
+''' </summary>
+Public Class ParticipantListJobTests
+    Implements IClassFixture(Of StandInServer)
+
+    Private ReadOnly mServer As StandInServer
+
+    Public Sub New(server As StandInServer)
+        mServer = server
+        mServer.UseAsLocalDatabase()
+        ' Signed in at agency 010, clinic 011.
+        ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim clinic As New WIC.Security.Location
+        clinic.AgencyId = "010"
+        clinic.ClinicId = "011"
+        ApplicationManager.CurrentStaffMember = WIC.Security.StaffMemberFactory.Create(New AuthenticationManager().CurrentUser, New WIC.Security.Roles, clinic)
+    End Sub
+
+    Private Sub AddMember(wicId As String, householdId As String, lastName As String, firstName As String, dateOfBirth As String, wicStatus As String)
+        mServer.NewHelper().ExecuteNonQuery(String.Format("INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, FIRSTNAME, DATEOFBIRTH, GENDER, WICSTATUS) VALUES ('{0}', '{1}', '010', '011', '{2}', '{3}', '{4}', 'F', '{5}')", wicId, householdId, lastName, firstName, dateOfBirth, wicStatus))
+    End Sub
+
+    Private Shared Function WicIds(items As ParticipantListItems) As String()
+        Return items.Cast(Of ParticipantListItem)().Select(Function(i) i.StateWicId).OrderBy(Function(s) s).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub AnApplicantSavedAtPrescreeningIsFoundByNameByHouseholdAndAsADuplicate()
+        ' Another Maria Lopez (born a year earlier) and a Lopez of another name, in other households of the clinic.
+        AddMember("90000001", "90000001", "Lopez", "Maria", "05/01/2023", "C")
+        AddMember("90000002", "90000002", "Lopez", "Rosa", "03/15/2024", "I")
+        Dim dob As New Date(2024, 3, 15)
+        Dim household As New Household()
+        household.Address = "5 Elm Street" : household.CountyCode = "001" : household.LocalMunicipalityCode = "01" : household.LegalMunicipalityCode = "01"
+        household.State = "ZZ" : household.Zip = "99002" : household.MailAddress = "5 Elm Street" : household.MailCity = "Capital City" : household.MailState = "ZZ" : household.MailZip = "99002"
+        household.AuthRepLastName = "Lopez" : household.AuthRepFirstName = "Ana"
+        household.LearnedOfWicCode = "1" : household.Telephone1 = "5555550123" : household.Language1Code = "E"
+        Dim member As New Member()
+        member.LastName = "Lopez" : member.FirstName = "Maria" : member.DateOfBirth = dob : member.GenderCode = "F" : member.WicStatusCode = "I"
+        member.AgencyId = "010" : member.ClinicId = "011" : member.UserProfileId = "clinic1" : member.ApplicationDate = Now
+        member.ResidencyProofCode = "X" : member.IdentificationProofCode = "X" : member.IssuanceFrequencyCode = "T"
+        Dim noDate As Date = Nothing
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        Assert.Empty(agent.SearchForDuplicates("Lopez", "Maria", dob))
+        member = agent.SaveApplicant(member, household, Nothing, noDate, noDate, noDate, 0)
+
+        Assert.False(String.IsNullOrEmpty(member.StateWicId))
+        Assert.False(String.IsNullOrEmpty(member.HouseholdId))
+        Assert.Equal({"90000001", member.StateWicId}.OrderBy(Function(s) s), WicIds(agent.SearchClinic("010", "011", "", "", "Lopez", "Maria", "", "", "", "", "", "", "")))
+        Assert.Equal({member.StateWicId}, WicIds(agent.SearchClinic("010", "011", "", member.HouseholdId, "", "", "", "", "", "", "", "", "")))
+        Assert.Equal({member.StateWicId}, WicIds(agent.SearchForDuplicates("Lopez", "Maria", dob)))
+    End Sub
+
+    <Fact>
+    Public Sub MarkedOnSiteAllMembersAreListedTheOldestOnlyPerHouseholdAndAMemberMarkedOffLeaves()
+        AddMember("80000001", "80000001", "Reyes", "Lia", Today.AddMonths(-3).ToString("MM/dd/yyyy"), "I")
+        AddMember("80000002", "80000001", "Reyes", "Eva", "06/01/1995", "N")
+        Dim agent = Instance.ParticipantServicesAgent()
+        ' As frmParticipantOnSite sends it: the arrival time, and the staff member's location as "agency-clinic".
+        agent.ToggleOnSite("80000001", Now.ToString("MMddyyyyHHmmss"), "010-011")
+        agent.ToggleOnSite("80000002", Now.ToString("MMddyyyyHHmmss"), "010-011")
+
+        Assert.Equal({"80000001", "80000002"}, agent.GetOnSiteList("010-011", "", True).Cast(Of OnSiteListItem)().Select(Function(i) i.StateWicId).OrderBy(Function(s) s))
+        Assert.Equal({"80000002"}, agent.GetOnSiteList("010-011", "", False).Cast(Of OnSiteListItem)().Select(Function(i) i.StateWicId))
+
+        ' Unchecked, as frmOnSiteGroup sends it: the smallest date.
+        agent.ToggleOnSite("80000001", New DateTime().ToString("MMddyyyyHHmmss"), "010-011")
+
+        Assert.Equal({"80000002"}, agent.GetOnSiteList("010-011", "", True).Cast(Of OnSiteListItem)().Select(Function(i) i.StateWicId))
+    End Sub
+
+End Class
