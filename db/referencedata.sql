@@ -109,3 +109,134 @@ INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('ENABLEC
 -- the check printer's tray is taken from the printer set-up the state keeps on the server (Y) rather than from the
 -- workstation's default benefit printer; no.
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CHEQUE_PRINTERNAME_TRAY_OVERRIDE', 'N', 'Check printer tray from the state printer set-up');
+
+-- NonWicWomanList (019): the states the outreach woman's mailing address and the list's search offer (dictionary
+-- STATE, 019 NonWicWomanList.GetStates; the forms preselect the state profile's STATECD): the test state.
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('STATE', 'ZZ', 'Test State', 1, 'Y', 'Y', 'N');
+
+-- NonWicWomanList (019), the WIC outreach breast-pump loaner programme: its features (056 FeatureTypeEnum
+-- ftWicOutreach_*) held with full access by the clinic role. The program starts only with Delegate or Admin access to
+-- the outreach woman feature (019 Startup: NonWicWomanListProgram); issuing breastfeeding items needs the issue feature
+-- (frmNonWicWomanList: OtherBPIIssuance, 028 frmIssuance: ISSUE_BFITEMS_VALUE) and the history its own
+-- (OtherBPIIssuanceHistory). OR IGNORE: another job may hold the same features.
+INSERT OR IGNORE INTO FEATURE (FEATUREID, DESCRIPTION, FEATUREGROUP) VALUES (810, 'WIC Outreach Loaner Program', 'WIC Outreach');
+INSERT OR IGNORE INTO FEATURE (FEATUREID, DESCRIPTION, FEATUREGROUP) VALUES (811, 'WIC Outreach Woman', 'WIC Outreach');
+INSERT OR IGNORE INTO FEATURE (FEATUREID, DESCRIPTION, FEATUREGROUP) VALUES (812, 'Issue Breastfeeding Items', 'WIC Outreach');
+INSERT OR IGNORE INTO FEATURE (FEATUREID, DESCRIPTION, FEATUREGROUP) VALUES (813, 'Breastpump Issuance History', 'WIC Outreach');
+INSERT OR IGNORE INTO PERMISSION (PERMISSIONID, ACCESSLEVELID, FEATUREID) VALUES (810, 4, 810);
+INSERT OR IGNORE INTO PERMISSION (PERMISSIONID, ACCESSLEVELID, FEATUREID) VALUES (811, 4, 811);
+INSERT OR IGNORE INTO PERMISSION (PERMISSIONID, ACCESSLEVELID, FEATUREID) VALUES (812, 4, 812);
+INSERT OR IGNORE INTO PERMISSION (PERMISSIONID, ACCESSLEVELID, FEATUREID) VALUES (813, 4, 813);
+INSERT OR IGNORE INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (810, 1);
+INSERT OR IGNORE INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (811, 1);
+INSERT OR IGNORE INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (812, 1);
+INSERT OR IGNORE INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (813, 1);
+
+-- Appointments (P4): the caption the scheduling window (005 frmAppointmentScheduling, at the end of its load)
+-- shows over the participant's medical update date (053 BusinessRules.GetClnMedicalUpdateLabelValue, which fails
+-- when the rule is missing, so the window reports an error on every open).
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_MedicalUpdateLabel', 'Medical Update', 'Caption of the medical update date when scheduling');
+
+-- F2 Certify a participant (045 frmCertifyApplicant, 062 frmCertificationRiskFactors / frmCPAFollowup, 055
+-- ParticipantManager), what a certification needs at every clinic.
+-- The certification's end date (055 Participant.DetermineCertEndDate, shown and saved by frmCertifyApplicant): a child
+-- is certified for 12 months; an infant to the first birthday when certified before six months of age, otherwise for
+-- 6 months; no recertification of infants shortly before the first birthday; the end date is not moved to the end of
+-- the month or back off a weekend (CERTTOMONTHEND, ENDCERTBEFOREWEEKEND). Mid-certification assessments (frmCertifyApplicant: CreateMidCertificationRecord
+-- for certifications longer than six months, an infant's due after 6 months) are created; the certification notice is
+-- offered as a choice, not printed automatically.
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_CHILDCERTLENGTH', '12', 'Months a child is certified for');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CERTTOMONTHEND', 'N', 'Certifications run to the end of the month');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('ENDCERTBEFOREWEEKEND', 'N', 'Certifications end before a weekend');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('1YRINFANTCERT', 'Y', 'Infants under six months are certified to the first birthday');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_INFANTCERTLENGTH', '6', 'Months an infant is certified for');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_INFANTRECERTBEFORE1STBIRTHDAY', 'N', 'Infants are recertified in the 30 days before the first birthday');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CreateMCAs', 'Y', 'Mid-certification assessments are created at certification');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_InfantAgeMCADueInMonths', '6', 'Months after certification an infant mid-certification assessment is due');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CERT_NOTICE_AUTOMATICPRINT', 'N', 'The certification notice is printed without asking');
+
+-- F2 system-assigned risk factors (055 ParticipantManager.SaveRiskFactors/AddRiskFactors, the guided script's risk
+-- factor step, e.g. a pregnant woman's weight gain: CheckForLowMaternalWeightGain and the 133 check): the pre-pregnancy
+-- height is asked, not hidden, and weight gain is judged from the latest measurement, not the two most recent.
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('HIDE_PREPREGNANCY_HEIGHT', 'N', 'The pre-pregnancy height is not asked');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UseTwoMostRecentMesurementsRF131P', 'N', 'Low maternal weight gain (131) is judged from the two most recent measurements');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UseTwoMostRecentMesurementsRF133P', 'N', 'High maternal weight gain (133) is judged from the two most recent measurements');
+
+-- F2 risk factors (062 frmCertificationRiskFactors and ctlRiskFactors read RISKFACTORREFERENCE by WIC category, age
+-- category, the amount of breastfeeding of the woman's or infant's infants ('4' = none, also when there are none) and
+-- dates; 055 ParticipantUtils.GetAgeCategory reads AGECATEGORY): one age category per WIC category (infants in months,
+-- others in years), and for each category a few nutrition risks a CPA assigns, with its priority (P, B and I priority
+-- 1 medical risks, C 3, N 6; dietary risk 401 P/B/I 4, C 5, N 6; the default food package priority the same);
+-- failure to thrive (134) marks the certification high risk.
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'I', 'Infant', 'M', 0, 11, 1, 'Y');
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'C', 'Child', 'Y', 1, 4, 1, 'Y');
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'P', 'Pregnant woman', 'Y', 10, 55, 1, 'Y');
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'B', 'Breastfeeding woman', 'Y', 10, 55, 1, 'Y');
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'N', 'Postpartum woman', 'Y', 10, 55, 1, 'Y');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('331', 'P', '1', '4', '4', '1', '1', 'N', 'Pregnancy at a young age', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('201', 'P', '1', '4', '4', '1', '1', 'N', 'Low hematocrit or hemoglobin', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('401', 'P', '1', '4', '4', '4', '4', 'N', 'Failure to meet dietary guidelines', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('201', 'B', '1', '1', '4', '1', '1', 'N', 'Low hematocrit or hemoglobin', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('201', 'B', '1', '2', '4', '1', '1', 'N', 'Low hematocrit or hemoglobin', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('201', 'B', '1', '4', '4', '1', '1', 'N', 'Low hematocrit or hemoglobin', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('401', 'B', '1', '1', '4', '4', '4', 'N', 'Failure to meet dietary guidelines', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('401', 'B', '1', '2', '4', '4', '4', 'N', 'Failure to meet dietary guidelines', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('401', 'B', '1', '4', '4', '4', '4', 'N', 'Failure to meet dietary guidelines', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('201', 'N', '1', '4', '4', '6', '6', 'N', 'Low hematocrit or hemoglobin', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('401', 'N', '1', '4', '4', '6', '6', 'N', 'Failure to meet dietary guidelines', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('134', 'I', '1', '1', '4', '1', '1', 'Y', 'Failure to thrive', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('134', 'I', '1', '2', '4', '1', '1', 'Y', 'Failure to thrive', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('134', 'I', '1', '4', '4', '1', '1', 'Y', 'Failure to thrive', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('401', 'I', '1', '1', '4', '4', '4', 'N', 'Failure to meet dietary guidelines', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('401', 'I', '1', '2', '4', '4', '4', 'N', 'Failure to meet dietary guidelines', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('401', 'I', '1', '4', '4', '4', '4', 'N', 'Failure to meet dietary guidelines', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('134', 'C', '1', '4', '4', '3', '3', 'Y', 'Failure to thrive', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('201', 'C', '1', '4', '4', '3', '3', 'N', 'Low hematocrit or hemoglobin', 'C', '2000-01-01', '2099-12-31');
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, EFFECTIVEDATE, EXPIRATIONDATE) VALUES ('401', 'C', '1', '4', '4', '5', '5', 'N', 'Failure to meet dietary guidelines', 'C', '2000-01-01', '2099-12-31');
+
+-- The languages (dictionary LANGUAGE): the clinic's default language (SERVICESITE.DEFAULTLANGUAGE 'E' above), a
+-- household's preferred language and a group class's language read their descriptions here; the day's schedule
+-- (043 CalendarManager.GetSchedules, 005 frmViewAppointments) lists a class's enrollments only through this join.
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('LANGUAGE', 'E', 'English', 1, 'Y', 'Y', 'N');
+
+-- ParticipantFolder (011) issuing food benefits (F5: IssueChecks -> 009 frmChecksIssuance -> CheckProcess
+-- GetQualifiedMembers / DetermineBenefits / DistributeFoodInstrumentsForHousehold / PrepareForPrint, frmCaptureSignature;
+-- the rules 009 BenefitvalidatorBase.InitializeBusinessRules reads, and the check print's): a plain working set for
+-- this workstation, not a state's configuration. Benefits go by calendar month (BenefitDateMonthly): a set runs from
+-- the first of the month (printed) or today to the month's last day and is valid through that day (no extra
+-- expiration days); the next month's set can be issued only from the current set's last day on (no future months;
+-- the issue message's "27" is the product's text, not this value). The package-by-days limits are all 0: every set is
+-- a full package except one issued on the last day of its month (a quarter package, an infant's a half one). Nobody
+-- needs an education contact or a blood-work note first, there is no extra initial month-to-month set and no voucher
+-- split; the check's bank fields are zero placeholders (no bank set up here), with no overlay macro and no check digit.
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_BenefitsStartOnFirstDayOfMonth', 'Y', 'Benefits are issued by calendar month, starting on the first day of the month');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_PromptForPFDTUAdjustment', 'N', 'Staff are not asked to adjust the printed first day to use');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_CreateInitialMonthToMonthBenefit', 'N', 'No extra month-to-month set in the certification''s first month');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_SuggestLastBenefitForChildren', 'N', 'No last benefit is suggested for a child leaving the program');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_AllowFutureBenefitsWithinDays', '0', 'Days before the last day to use that the next benefits may be issued (no future months)');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('FI_EXPIRATION_DAYS', '0', 'Days after the last day to use that a food instrument expires');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('EDCONTACTFORFI_INDIVCOUNT', '0', 'Individual education contacts a high-risk participant needs before benefits (0: none)');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('VOUCHERSPERPERIOD', '0', 'Vouchers per WIC month for voucher issuance (0: not limited)');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('I_MAX_DAYS_HALF_PACKAGE', '0', 'Infant: longest benefit period, in days after its first day to use, that gets a half package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('I_MAX_DAYS_THREE_QUARTER_PACKAGE', '0', 'Infant: longest benefit period, in days after its first day to use, that gets a three-quarter package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('P_MAX_DAYS_QUARTER_PACKAGE', '0', 'Pregnant: longest benefit period, in days after its first day to use, that gets a quarter package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('P_MAX_DAYS_HALF_PACKAGE', '0', 'Pregnant: longest benefit period, in days after its first day to use, that gets a half package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('P_MAX_DAYS_THREE_QUARTER_PACKAGE', '0', 'Pregnant: longest benefit period, in days after its first day to use, that gets a three-quarter package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('B_MAX_DAYS_QUARTER_PACKAGE', '0', 'Breastfeeding: longest benefit period, in days after its first day to use, that gets a quarter package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('B_MAX_DAYS_HALF_PACKAGE', '0', 'Breastfeeding: longest benefit period, in days after its first day to use, that gets a half package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('B_MAX_DAYS_THREE_QUARTER_PACKAGE', '0', 'Breastfeeding: longest benefit period, in days after its first day to use, that gets a three-quarter package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('N_MAX_DAYS_QUARTER_PACKAGE', '0', 'Non-breastfeeding: longest benefit period, in days after its first day to use, that gets a quarter package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('N_MAX_DAYS_HALF_PACKAGE', '0', 'Non-breastfeeding: longest benefit period, in days after its first day to use, that gets a half package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('N_MAX_DAYS_THREE_QUARTER_PACKAGE', '0', 'Non-breastfeeding: longest benefit period, in days after its first day to use, that gets a three-quarter package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('C_MAX_DAYS_QUARTER_PACKAGE', '0', 'Child: longest benefit period, in days after its first day to use, that gets a quarter package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('C_MAX_DAYS_HALF_PACKAGE', '0', 'Child: longest benefit period, in days after its first day to use, that gets a half package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('C_MAX_DAYS_THREE_QUARTER_PACKAGE', '0', 'Child: longest benefit period, in days after its first day to use, that gets a three-quarter package');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('BWRequireNote', 'N', 'Issuing with delayed blood work needs no note');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('BWIssuanceLimit', '0', 'Issuances allowed while blood work is delayed, when a note is required');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('PENDINGRESIDENCYPROOFVALUE', 'P', 'Residency proof code meaning proof is pending');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('TRANSIT', '000000000', 'Bank transit (routing) number printed on checks (placeholder: no bank set up)');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('ONUS', '0000000000', 'On-us (account) field printed on checks (placeholder: no bank set up)');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('IncludeCheckDigit', 'N', 'Check serial numbers carry no check digit');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_UseCrystalReportCheckLayout', 'N', 'Checks print as PCL straight to the printer, not through the Crystal layout');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CHECKOVERLAYID', '0', 'PCL overlay (form) macro printed under each check (0: none)');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CREATEGENERALNOTEWHENMAILINGCHECKS', 'N', 'No general note is written when checks are mailed');

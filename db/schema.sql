@@ -11059,3 +11059,247 @@ SELECT DISTINCT u.USERID AS USERID, l.AgencyID AS AGENCYID, l.ServiceSiteID AS S
 FROM USERLOCATIONROLE r
 JOIN LOCATION l ON l.LocationID = r.LOCATIONID
 JOIN USERPROFILE u ON u.USERID = r.USERID;
+
+-- ======== NonWicWomanList (019): outreach (non-WIC) women, and breastfeeding items issued to them (028)
+-- V_NONWICWOMANINFANTLIST: 012 Mapping/NonWicWomanInfantListItemMapping.vb (NonWicMananger.GetNonWicWomen, the
+-- outreach list's search by id, infant birth date or demographics, 019 frmNonWicWomanList.Search). In the product a
+-- view: one row per infant of each outreach woman (NonWicWomanInfant), repeating the woman's fields (NonWicWoman,
+-- whose mailing columns are named as the list item's properties); a woman with no infant gives one row with empty
+-- infant fields (as NonWicWomanInfantListItems.AddNewWomanAndInfants builds the list after a save). Made a table
+-- earlier in this file; dropped and replaced here by the view (the stand-in takes no DROP ... IF EXISTS).
+DROP TABLE V_NONWICWOMANINFANTLIST;
+CREATE VIEW V_NONWICWOMANINFANTLIST AS
+SELECT w.NonWicWomanId AS NonWicWomanId, w.LastName AS LastName, w.FirstName AS FirstName,
+       w.MiddleInitial AS MiddleInitial, w.MailAddress AS Address, w.MailCity AS City, w.MailState AS State,
+       w.MailZip AS ZipCode, w.Telephone1 AS Telephone, i.DateOfBirth AS InfantDOB, i.LastName AS InfantLastName,
+       i.FirstName AS InfantFirstName, i.MiddleInitial AS InfantMiddleInitial
+FROM NonWicWoman w
+LEFT JOIN NonWicWomanInfant i ON i.NonWicWomanId = w.NonWicWomanId;
+
+-- V_PRODUCTS_CLINIC: 051 WIC/Inventory/Mapping/ProductClinicListItemMapping.vb (InventoryManager.GetProductsAtClinic,
+-- the items offered when breastfeeding items are issued, 028 frmItem.LoadItems). In the product a view: each product
+-- (PRODUCT, its INVENTORY) with stock consigned to an inventory location (INVENTORYCONSIGNED); its name is the
+-- manufacturer, brand and brand type (MANUFACTURER, MANUFACTURERBRAND, MANUFACTURERBRANDTYPE: 30 + 1 + 30 + 1 + 30, as
+-- BFInventoryListItemMapping sizes PRODUCTNAME), its sub class use and type are their dictionary descriptions
+-- (INVPDCTSUBCLASSUSE, INVPDCTSUBCLASSTYPE; the code where the dictionary has none). Its only caller passes the staff
+-- member's LocationId (frmItem: CurrentStaffMember.Location.LocationId, as it does to
+-- GetInventoryConsignedForProductClinic, which turns it into the inventory location by INVENTORYLOCATION.LOCATIONID),
+-- so the column InventoryLocationId carries the LOCATIONID of the inventory location the stock is consigned to.
+-- Made a table earlier in this file; dropped and replaced here by the view.
+DROP TABLE V_PRODUCTS_CLINIC;
+CREATE VIEW V_PRODUCTS_CLINIC AS
+SELECT DISTINCT p.PRODUCTID AS ProductId,
+       TRIM(COALESCE(m.NAME, '') || ' ' || COALESCE(b.DESCRIPTION, '') || ' ' || COALESCE(t.DESCRIPTION, '')) AS PRODUCTNAME,
+       p.SUBCLASS AS SubClass, COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SUBCLASSUSE,
+       COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SUBCLASSTYPE, p.MANUFACTURERBRANDTYPEID AS ManufacturerBrandTypeId,
+       inv.ISTRACKED AS IsTracked, il.LOCATIONID AS InventoryLocationId
+FROM PRODUCT p
+JOIN INVENTORY inv ON inv.PRODUCTID = p.PRODUCTID
+JOIN INVENTORYCONSIGNED c ON c.INVENTORYID = inv.INVENTORYID
+JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = c.INVENTORYLOCATIONID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
+
+-- V_BREASTPUMPISSUANCE: 051 WIC/Inventory/Mapping/InventoryIssuedListItemMapping.vb (InventoryManager.GetIssuanceHistory,
+-- 028 frmIssuanceHistory; GetInventoryIssuedForProductClinic). In the product a view: each issue of an item
+-- (INVENTORYISSUED) with its product (INVENTORY.PRODUCTID, named as in V_PRODUCTS_CLINIC, its SUBCLASS), whether it
+-- is tracked (INVENTORY.ISTRACKED), the tracked item's serial number and status (INVENTORYITEM), the date it came
+-- back, and the customer it went to (CUSTOMER): GetIssuanceHistory filters on StateWicId (a participant) or
+-- NonWicWomanId (an outreach woman), and counselor mode keeps the rows with a counselor's name ("Last, First M" of
+-- BFCOUNSELOR: 25 + 2 + 20 + 1 + 1 = 49, empty when the customer is no counselor). Made a table earlier in this
+-- file; dropped and replaced here by the view.
+DROP TABLE V_BREASTPUMPISSUANCE;
+CREATE VIEW V_BREASTPUMPISSUANCE AS
+SELECT ii.INVENTORYISSUEDID AS InventoryIssuedId, ii.INVENTORYID AS InventoryId, ii.INVENTORYITEMID AS InventoryItemId,
+       ii.CUSTOMERID AS CUSTOMERID, inv.PRODUCTID AS ProductId, ii.ISSUEDDATE AS IssuedDate, ii.QUANTITY AS Quantity,
+       TRIM(COALESCE(m.NAME, '') || ' ' || COALESCE(b.DESCRIPTION, '') || ' ' || COALESCE(t.DESCRIPTION, '')) AS PRODUCTNAME,
+       it.STATUS AS Status, it.SERIALNBR AS SerialNbr, ii.RETURNEDDATE AS ReturnedDate, p.SUBCLASS AS SubClass,
+       CASE WHEN bc.BFCOUNSELORID IS NULL THEN ''
+            ELSE RTRIM(COALESCE(bc.LASTNAME, '') || ', ' || COALESCE(bc.FIRSTNAME, '') || ' ' || COALESCE(bc.MIDDLEINITIAL, ''))
+       END AS COUNSELORNAME,
+       inv.ISTRACKED AS ISTRACKED, cu.STATEWICID AS StateWicId, cu.NONWICWOMANID AS NonWicWomanId,
+       cu.BFCOUNSELORID AS BFCounselorId
+FROM INVENTORYISSUED ii
+JOIN INVENTORY inv ON inv.INVENTORYID = ii.INVENTORYID
+LEFT JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN INVENTORYITEM it ON it.INVENTORYITEMID = ii.INVENTORYITEMID
+LEFT JOIN CUSTOMER cu ON cu.CUSTOMERID = ii.CUSTOMERID
+LEFT JOIN BFCOUNSELOR bc ON bc.BFCOUNSELORID = cu.BFCOUNSELORID;
+
+-- ======== Appointments (P4: 005 frmAppointmentScheduling, frmViewAppointments, frmMissedAppointments)
+-- V_MEMBERLIST: 055 Mapping/MemberListItemMapping.vb (ParticipantManager.GetMemberListItems, by household; the
+-- scheduling window lists a household's members by it as "StateWicId - MemberName", 005 frmAppointmentScheduling
+-- LoadMember). In the product a view: one row per member (MEMBER) with its household's mailing address
+-- (HOUSEHOLD), its clinic's follow-up method and frequency (SERVICESITE), its WIC category's description
+-- (WICSTATUS) and its name as the calendar shows it ("Last First M", as 043 CalendarManager's appointment query
+-- builds MemberName). Made a table earlier in this file; replaced here by the view.
+DROP TABLE V_MEMBERLIST;
+CREATE VIEW V_MEMBERLIST AS
+SELECT m.AGENCYID AS AgencyId, m.SERVICESITEID AS ServiceSiteId, m.HOUSEHOLDID AS HouseHoldId,
+       m.STATEWICID AS StateWicId, m.FIRSTNAME AS FirstName,
+       RTRIM(IFNULL(m.LASTNAME, '')) || ' ' || IFNULL(m.FIRSTNAME, '')
+         || CASE WHEN m.MIDDLEINITIAL IS NULL OR m.MIDDLEINITIAL = '' THEN '' ELSE ' ' || RTRIM(m.MIDDLEINITIAL) END AS MemberName,
+       m.WICSTATUS AS WICSTATUS, m.GENDER AS GENDER, m.DATEOFBIRTH AS DATEOFBIRTH,
+       m.ISSUANCEFREQUENCY AS ISSUANCEFREQUENCY, s.FOLLOWUPFREQUENCY AS FOLLOWUPFREQUENCY,
+       s.FOLLOWUPMETHOD AS FOLLOWUPMETHOD, h.MAILADDRESS AS MailAddress, h.MAILCITY AS MailCity,
+       h.MAILSTATE AS MailState, h.MAILZIP AS MailZip, m.LASTNAME AS LASTNAME, m.ONPREMISESDTTM AS ONPREMISESDTTM,
+       w.DESCRIPTION AS description
+FROM MEMBER m
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = m.AGENCYID AND s.SERVICESITEID = m.SERVICESITEID
+LEFT JOIN WICSTATUS w ON w.WICSTATUS = m.WICSTATUS;
+
+-- V_MissedAppointments: 043 WIC/Calendar/Mapping/MissedappointmentsMapping.designer.vb (CalendarManager.
+-- GetMissedAppointments, by clinic and date range, WIC categories and whether classes count, for the missed
+-- appointment follow-up window 005 frmMissedAppointments; and by household and day). In the product a view: each
+-- appointment (APPOINTMENT) and each class enrollment (CLASSENROLLMENT of a CLASSSCHEDULE) dated before today that
+-- was not kept, with its type (APPOINTMENTTYPE; a class is 'Group Nutrition' with its class type's TOPIC as the
+-- group topic), the member (name "Last First M" as the calendar builds it, WicStatus the WIC category code the
+-- window filters by, WicCategory its description), the household's mailing address, telephone and preferred
+-- language, the agency and clinic names, and the follow-up recorded on it. Made a table earlier in this file;
+-- replaced here by the view.
+DROP TABLE V_MissedAppointments;
+CREATE VIEW V_MissedAppointments AS
+SELECT a.APPOINTMENTID AS AppointmentId, a.APPOINTMENTDATE AS AppointmentDate, a.STATEWICID AS StateWicID,
+       a.HOUSEHOLDID AS HouseholdId, a.APPOINTMENTTYPEID AS AppointmentTypeID, t.DESCRIPTION AS AppointmentType,
+       '' AS GroupTopic,
+       RTRIM(IFNULL(m.LASTNAME, '')) || ' ' || IFNULL(m.FIRSTNAME, '')
+         || CASE WHEN m.MIDDLEINITIAL IS NULL OR m.MIDDLEINITIAL = '' THEN '' ELSE ' ' || RTRIM(m.MIDDLEINITIAL) END AS MemberName,
+       w.DESCRIPTION AS WicCategory, m.WICSTATUS AS WicStatus, h.MAILADDRESS AS MailAddress, h.MAILCITY AS MailCity,
+       h.TELEPHONE1 AS Telephone1, a.AGENCYID AS AgencyId, ag.NAME AS AgencyName, a.SERVICESITEID AS ClinicId,
+       s.SERVICESITENAME AS ClinicName, h.LANGUAGEPREFERENCE AS LANGUAGEPREFERENCE, a.FOLLOWUPDATE AS FOLLOWUPDATE,
+       a.FOLLOWUPCOMMENT AS Followupcomments, a.FOLLOWUPCOMPLETED AS FOLLOWUPCOMPLETED, h.MAILSTATE AS MailState,
+       h.MAILZIP AS MailZip
+FROM APPOINTMENT a
+LEFT JOIN APPOINTMENTTYPE t ON t.APPOINTMENTTYPEID = a.APPOINTMENTTYPEID
+LEFT JOIN MEMBER m ON m.STATEWICID = a.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = a.HOUSEHOLDID
+LEFT JOIN WICSTATUS w ON w.WICSTATUS = m.WICSTATUS
+LEFT JOIN AGENCY ag ON ag.AGENCYID = a.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = a.AGENCYID AND s.SERVICESITEID = a.SERVICESITEID
+WHERE IFNULL(a.APPOINTMENTKEPT, 'N') <> 'Y' AND a.APPOINTMENTDATE < date('now', 'localtime')
+UNION ALL
+SELECT ce.ENROLLMENTID, cs.CLASSDATE, ce.STATEWICID, ce.HOUSEHOLDID, cs.CLASSTYPEID, 'Group Nutrition', ct.TOPIC,
+       RTRIM(IFNULL(m.LASTNAME, '')) || ' ' || IFNULL(m.FIRSTNAME, '')
+         || CASE WHEN m.MIDDLEINITIAL IS NULL OR m.MIDDLEINITIAL = '' THEN '' ELSE ' ' || RTRIM(m.MIDDLEINITIAL) END,
+       w.DESCRIPTION, m.WICSTATUS, h.MAILADDRESS, h.MAILCITY, h.TELEPHONE1, cs.AGENCYID, ag.NAME, cs.SERVICESITEID,
+       s.SERVICESITENAME, h.LANGUAGEPREFERENCE, ce.FOLLOWUPDATE, ce.FOLLOWUPCOMMENTS, ce.FOLLOWUPCOMPLETED,
+       h.MAILSTATE, h.MAILZIP
+FROM CLASSENROLLMENT ce
+JOIN CLASSSCHEDULE cs ON cs.CLASSSCHEDULEID = ce.CLASSSCHEDULEID
+LEFT JOIN CLASSTYPE ct ON ct.CLASSTYPEID = cs.CLASSTYPEID
+LEFT JOIN MEMBER m ON m.STATEWICID = ce.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = ce.HOUSEHOLDID
+LEFT JOIN WICSTATUS w ON w.WICSTATUS = m.WICSTATUS
+LEFT JOIN AGENCY ag ON ag.AGENCYID = cs.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = cs.AGENCYID AND s.SERVICESITEID = cs.SERVICESITEID
+WHERE IFNULL(ce.ENROLLMENTKEPT, 'N') <> 'Y' AND cs.CLASSDATE < date('now', 'localtime');
+
+-- CHILD again, for F2 certify (a child member is saved and read back by ParticipantManager.SaveParticipant/GetChild):
+-- HEALTHFACILITYID holds the Int32 HealthFacilityId of 055 Mapping/Mappings.vb (NumericId), so int, not varchar;
+-- read back as text it could not be set on Child (MissingMethodException Child.HealthFacilityId).
+DROP TABLE CHILD;
+CREATE TABLE CHILD (
+    STATEWICID varchar(8) NOT NULL,
+    MOTHERSTATEWICID varchar(8) NULL,
+    EVERBREASTFED varchar(1) NULL,
+    CURRENTLYBREASTFED varchar(1) NULL,
+    AMOUNTBREASTFEEDING varchar(1) NULL,
+    BREASTFEEDINGBEGAN datetime NULL,
+    BREASTFEEDINGEND datetime NULL,
+    BFINFORMATIONDATE datetime NULL,
+    AGEINTROFORMULA varchar(1) NULL,
+    MULTIPLEBIRTH varchar(1) NULL,
+    WEIGHTPOUNDS int NULL,
+    WEIGHTOUNCES int NULL,
+    LENGTHINCHES int NULL,
+    LENGTHEIGHTHS int NULL,
+    PREMATUREBIRTH varchar(1) NULL,
+    WEEKSGESTATION int NULL,
+    DAYSGESTATION int NULL,
+    MOTHERDOB datetime NULL,
+    HEALTHFACILITYID int NULL,
+    IMMUNIZATIONCONSENT varchar(1) NULL,
+    REGISTRYID varchar(15) NULL,
+    IMMUNIZATIONSTATUS varchar(1) NULL,
+    IMMUNIZATIONSTATUSUPDATEDATE datetime NULL,
+    REFUSEDVACCINATIONREASON varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    UPDATERECORD varchar(1) NULL,
+    IMMUNIZATIONSTATUSSOURCE varchar(1) NULL,
+    BFVERIFIEDDATE datetime NULL,
+    BFVERIFIEDUPDATEDATE datetime NULL,
+    SUPPFEEDBEGANDATE datetime NULL,
+    TVVIDEOVIEWING varchar(1) NULL,
+    HOUSEHOLDSMOKING varchar(1) NULL,
+    SOLIDSINTRODUCEDDATE datetime NULL,
+    BIRTHINFOUNKNOWN varchar(1) NULL,
+    DIABETESMELLITUS varchar(1) NULL,
+    HYPERTENSION varchar(1) NULL,
+    CURRENTLYBREASTFEDBEYONDONEYEAR varchar(1) NULL,
+    PRIMARY KEY (STATEWICID)
+);
+
+-- ======== ParticipantFolder issuing food benefits (F5: 009 frmChecksIssuance / CheckProcess)
+-- V_OUTSTANDINGSETS: 050 Mapping/FoodInstrumentSetListItemMapping.vb and FoodInstrumetSetListItemMapping.vb
+-- (FoodInstrumentsManager.GetOutStandingSets, which issuing benefits, 009 CheckProcess.addItemsToHHIssuedFiSetListItems,
+-- reads for each member to find the sets already issued: so a month is not issued twice, the next set follows the
+-- last one, and voided sets are told apart). In the product a view: one row per food instrument of each food
+-- instrument set (FOODINSTRUMENTSET, FOODINSTRUMENT; a set without instruments gives one row with empty instrument
+-- fields), with the set's dates and the instrument's serial number, delivery type and void / stolen / lost / paid
+-- dates, and the member's name (MEMBER, "Last, First"). Made a table earlier in this file; dropped and replaced here.
+DROP TABLE V_OUTSTANDINGSETS;
+CREATE VIEW V_OUTSTANDINGSETS AS
+SELECT s.FIRSTUSEDATE AS FirstUseDate, f.VOIDEDDATE AS VoidedDate, f.REPORTEDSTOLENDATE AS ReportedStolenDate,
+       f.REPORTEDLOSTDATE AS ReportedLostDate, s.LASTUSEDATE AS LastUseDate, s.ISSUEDDATE AS IssuedDate,
+       s.STATEWICID AS StateWICID, s.FOODINSTRUMENTSETID AS FoodInstrumentSetID,
+       RTRIM(IFNULL(m.LASTNAME, '')) || ', ' || IFNULL(m.FIRSTNAME, '') AS MemberName, f.SERIALNO AS SerialNo,
+       s.PARTICIPATIONDATE AS ParticipationDate, f.DELIVERYSYSTEMTYPE AS DeliverySystemType,
+       s.PRINTEDFDTU AS PRINTEDFDTU, f.PAIDDATE AS PAIDDATE
+FROM FOODINSTRUMENTSET s
+LEFT JOIN FOODINSTRUMENT f ON f.FOODINSTRUMENTSETID = s.FOODINSTRUMENTSETID
+LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID;
+
+-- V_MEMBERINFOS again (made a view above): its LastCheckLDTU, which 009 CheckProcess.GetQualifiedMembers weighs
+-- against CLN_AllowFutureBenefitsWithinDays before a member gets more benefits, is the last day to use of the
+-- member's latest food instrument set that still has a usable instrument (not voided, or a direct-ship one voided
+-- after it was paid: the rule of 050 FoodInstrumentsManager.UpdateLastCheckLDTU), else MEMBER.LASTCHECKLDTU. Offline
+-- nothing keeps MEMBER.LASTCHECKLDTU up to date when benefits are saved (in the product the server does, by
+-- UpdateLastCheckLDTUForList), so without this a member could be issued the next month straight away.
+DROP VIEW V_MEMBERINFOS;
+CREATE VIEW V_MEMBERINFOS AS
+SELECT (SELECT b.DELAYEDBLOODWORK FROM BLOODWORK b WHERE b.STATEWICID = m.STATEWICID
+        ORDER BY b.RESULTDATE DESC LIMIT 1) AS DELAYEDBLOODWORK,
+       m.STATEWICID AS stateWICID, m.HOUSEHOLDID AS HouseholdId, m.FIRSTNAME AS FirstName, m.AGENCYID AS AGENCYID,
+       m.SERVICESITEID AS ClinicId, m.ISSUANCEFREQUENCY AS ISSUANCEFREQUENCY, m.LASTNAME AS LastName,
+       m.MIDDLEINITIAL AS MiddleInitial, m.WICSTATUS AS WicStatus, m.CERTIFICATIONDUEDATE AS CertificationDueDate,
+       m.VALIDCERTIFICATION AS ValidCertification, m.TERMINATED AS Terminated, m.HIGHRISK AS HighRisk,
+       m.WAITLISTBEGINDATE AS WaitListBeginDate, m.WAITLISTENDDATE AS WaitListEndDate, COALESCE((SELECT MAX(s.LASTUSEDATE) FROM FOODINSTRUMENTSET s WHERE s.STATEWICID = m.STATEWICID
+                AND EXISTS (SELECT 1 FROM FOODINSTRUMENT f WHERE f.FOODINSTRUMENTSETID = s.FOODINSTRUMENTSETID
+                            AND (f.VOIDEDDATE IS NULL OR (f.DELIVERYSYSTEMTYPE = 'D' AND f.PAIDDATE IS NOT NULL)))),
+                m.LASTCHECKLDTU) AS LastCheckLDTU,
+       m.DATEOFBIRTH AS DateOfBirth, m.CATEGORICALINELIGIBILITYDATE AS CategoricalIneligibilityDate,
+       m.CERTIFICATIONID AS CertificationId, c.CERTSTARTDATE AS CertStartDate, c.CERTENDDATE AS CertEndDate,
+       c.CERTEFFECTIVEDATE AS CertEffectiveDate, c.CERTTERMREASON AS Reasonremoved,
+       ch.AMOUNTBREASTFEEDING AS AmountBreastFeeding, c.PREGNANCYID AS PregnancyId, tr.DESCRIPTION AS TermReason,
+       ch.CURRENTLYBREASTFED AS CurrentlyBreastfed, ch.BFVERIFIEDDATE AS BFVERIFIEDDATE,
+       m.IDENTIFICATIONPROOF AS IdentificationProof, m.RESIDENCYPROOF AS ResidencyProof, pp.ACTDELIVDATE AS ACTDELIVDATE,
+       h.HOMELESSVERIFIEDDATE AS HOMELESSVERIFIEDDATE, m.PENDINGPROOFBENEFITISSUED AS PendingProofBenefitIssued,
+       (SELECT ic.PENDINGPROOF FROM INCOMECONTACT ic WHERE ic.STATEWICID = m.STATEWICID
+        ORDER BY ic.SCREENDATE DESC LIMIT 1) AS PendingProof,
+       h.HOMELESS AS Homeless, m.FOODPACKAGEIIIVERIFIEDDATE AS FoodPackageIIIVerifiedDate, m.VOCDOCUMENT AS VOCDOCUMENT
+FROM MEMBER m
+LEFT JOIN CERTCONTACT c ON c.CERTIFICATIONID = m.CERTIFICATIONID
+LEFT JOIN CHILD ch ON ch.STATEWICID = m.STATEWICID
+LEFT JOIN POSTPARTUM pp ON pp.POSTPARTUMID = c.POSTPARTUMID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN REFERENCEDICTIONARY tr ON tr.CATEGORY = 'TERMREASON' AND tr.EXTERNALID = c.CERTTERMREASON;

@@ -540,9 +540,9 @@ Partial Public Class FoodInstrumentsManager
                 Throw New Exception("StateWicId is required. Operation cancelled.")
             End If
             filters.Add(New Filter("StateWicId", OperatorType.Equal, stateWicId), ComparerType.And_)
-            ' Without inactive certifications, only rows with no EndDate are returned.
+            ' Without inactive certifications, only rows with no TerminationDate are returned.
             If Not includeInactiveCerts Then
-                filters.Add(New Filter("EndDate", OperatorType.IsNull), ComparerType.And_)
+                filters.Add(New Filter("TerminationDate", OperatorType.IsNull), ComparerType.And_)
             End If
             DBHelper.Search(CertificationMapping.GetMappings(), Certifications, filters)
 

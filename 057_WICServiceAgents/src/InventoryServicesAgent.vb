@@ -396,8 +396,8 @@ Public Class InventoryServicesAgent
     ByVal mode As IssuanceTypeEnum, ByVal stateWicId As String, ByVal bfCounselorId As Integer, _
      ByVal nonWicWomanId As Integer, ByVal name As String, ByVal locationID As String) As InventoryIssuedListItems
 
-        ' This empty collection is returned unless an online reply fills it. An empty online reply
-        ' therefore gives an empty result, not Nothing.
+        ' This empty collection is returned unless an online reply fills it (offline, the manager's
+        ' result replaces it). An empty online reply therefore gives an empty result, not Nothing.
         Dim issuedItemsResults As New InventoryIssuedListItems
         If Me.IsOnLine() Then
             Try
@@ -423,9 +423,8 @@ Public Class InventoryServicesAgent
         Else
             Try
                 Dim inventoryManager As New InventoryManager
-                ' Nothing from this call is assigned to the result. Offline saves therefore always
-                ' return the empty collection, and the saved items come back only in online mode.
-                inventoryManager.SaveIssuances(issuedItems, eSignId, mode, stateWicId, bfCounselorId, nonWicWomanId, name, locationID)
+                ' The items the manager could not issue come back, as they do online.
+                issuedItemsResults = inventoryManager.SaveIssuances(issuedItems, eSignId, mode, stateWicId, bfCounselorId, nonWicWomanId, name, locationID)
                 inventoryManager = Nothing
 
             Catch ex As Exception

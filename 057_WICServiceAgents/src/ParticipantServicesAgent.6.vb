@@ -43,6 +43,8 @@ Partial Public Class ParticipantServicesAgent
                 ' Offline the business layer's returned Participant replaces the one
                 ' constructed above.
                 participant = ParticipantManager.DeleteIncompleteCert(stateWicId)
+                ' Nothing (the certification was not removed) is given back, as online, as an unfilled Participant.
+                If participant Is Nothing Then participant = New WIC.Participant.Participant
                 ParticipantManager = Nothing
             End If
 

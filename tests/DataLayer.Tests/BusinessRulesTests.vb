@@ -6,8 +6,7 @@ Public Class StateRulesServer
 
     Public Sub New()
         Dim helper = NewHelper()
-        helper.ExecuteNonQuery("INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CERTTOMONTHEND', 'Y', 'Certifications run to the end of the month')")
-        helper.ExecuteNonQuery("INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('ENDCERTBEFOREWEEKEND', 'Y', 'Certifications end before a weekend')")
+        helper.ExecuteNonQuery("UPDATE STATEBUSINESSRULES SET VALUE = 'Y' WHERE CATEGORYID IN ('CERTTOMONTHEND', 'ENDCERTBEFOREWEEKEND')")
     End Sub
 
 End Class

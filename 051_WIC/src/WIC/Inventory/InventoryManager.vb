@@ -340,7 +340,7 @@ Namespace WIC.Inventory
 
                     End If
 
-                    If (item.IsTracked) Then
+                    If (item.IsTracked) AndAlso Not RejectestItems.Contains(item) Then
 
                         Dim inventoryItem As New InventoryItem()
 

@@ -1,0 +1,34 @@
+-- uspCreateMidCertificationRecord: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- Schedules a mid-certification assessment for a certification that was just completed (055
+-- ParticipantManager.CreateMidCertificationRecord, from 045 frmCertifyApplicant OK when the state rule CreateMCAs is
+-- on and the certification runs longer than six months, through ParticipantServicesAgent.CreateMidCertificationRecord):
+-- one MIDCERTIFICATION row, @next_mid_certification_id, due @mca_due_in_months months after the certification took
+-- effect (its CERTEFFECTIVEDATE, else its start date), not started; and its guided-script step records, one CertHistory
+-- row per certification step (Enums.CertStepType "1" Demographics .. "15" Issue Checks, the count the caller drew ids
+-- for), ids from @next_cert_history_id on, kept under the assessment (MidCertificationID; CertificationID empty, so
+-- they are not read as the certification's own steps), none acknowledged yet. @infant_30_days (an infant recertified
+-- in the 30 days before the first birthday) and @timestamp, @machine_id, @agency_id, @service_site_id change nothing
+-- stored here: the due date is counted the same way.
+-- Parameters: @cert_id int, @mca_due_in_months int, @machine_id varchar(100), @user_id varchar(20), @timestamp varchar(50), @next_mid_certification_id int, @next_cert_history_id int, @agency_id varchar(3), @service_site_id varchar(3), @infant_30_days bit
+SET NOCOUNT ON;
+INSERT INTO MIDCERTIFICATION (MidCertificationID, CertificationID, DueDate, CreateUserID, CreateDTTM, ModifyUserID, ModifyDTTM)
+SELECT @next_mid_certification_id, c.CERTIFICATIONID,
+       DATEADD(month, @mca_due_in_months, IFNULL(c.CERTEFFECTIVEDATE, c.CERTSTARTDATE)),
+       @user_id, GETDATE(), @user_id, GETDATE()
+FROM CERTCONTACT c
+WHERE c.CERTIFICATIONID = @cert_id;
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 0, NULL, @next_mid_certification_id, '1', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 1, NULL, @next_mid_certification_id, '2', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 2, NULL, @next_mid_certification_id, '3', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 3, NULL, @next_mid_certification_id, '4', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 4, NULL, @next_mid_certification_id, '5', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 5, NULL, @next_mid_certification_id, '6', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 6, NULL, @next_mid_certification_id, '7', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 7, NULL, @next_mid_certification_id, '8', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 8, NULL, @next_mid_certification_id, '9', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 9, NULL, @next_mid_certification_id, '10', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 10, NULL, @next_mid_certification_id, '11', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 11, NULL, @next_mid_certification_id, '12', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 12, NULL, @next_mid_certification_id, '13', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 13, NULL, @next_mid_certification_id, '14', 0, @user_id, GETDATE(), @user_id, GETDATE());
+INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM, ModifyUserID, ModifyDTTM) VALUES (@next_cert_history_id + 14, NULL, @next_mid_certification_id, '15', 0, @user_id, GETDATE(), @user_id, GETDATE());

@@ -1,0 +1,166 @@
+Imports WIC.Participant
+Imports WIC.ServiceAgents
+Imports WIC.Shared.Security
+
+''' <summary>Signed in as clinic1 at agency 010, clinic 011, on a fresh stand-in database, with its rows written directly.</summary>
+Public MustInherit Class ClinicJobTestBase
+    Protected ReadOnly mServer As StandInServer
+
+    Protected Sub New(server As StandInServer)
+        mServer = server
+        mServer.UseAsLocalDatabase()
+        ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim clinic As New WIC.Security.Location
+        clinic.AgencyId = "010"
+        clinic.ClinicId = "011"
+        ApplicationManager.CurrentStaffMember = WIC.Security.StaffMemberFactory.Create(New AuthenticationManager().CurrentUser, New WIC.Security.Roles, clinic)
+    End Sub
+
+    Protected Sub Exec(sql As String, ParamArray args() As Object)
+        mServer.NewHelper().ExecuteNonQuery(String.Format(sql, args))
+    End Sub
+
+    Protected Sub AddHousehold(householdId As String)
+        Exec("INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, STATECD, ZIPCODE, COUNTYCD, LOCALMUNICIPALITYID, LEGALMUNICIPALITYID, HOWHEARDABOUTWIC, MAILADDRESS, MAILCITY, MAILSTATE, MAILZIP, TELEPHONE1, HOUSEHOLDSIZE, LANGUAGE1, LANGUAGEPREFERENCE, HOMELESS, MIGRANT, TANF, FOODSTAMPS, FDPIR, INTERPRETERNEEDED, HOUSEHOLDSMOKING, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES ('{0}', '5 Elm Street', 'ZZ', '99002', '001', '0001', '0001', '1', '5 Elm Street', 'Capital City', 'ZZ', '99002', '5555550123', 3, 'E', 'E', 'N', 'N', 'N', 'N', 'N', 'N', 'N', 'setup', '2026-01-05', 'N')", householdId)
+    End Sub
+
+    ''' <summary>A member of the household at 010/011; a current certification when certificationId is not 0.</summary>
+    Protected Sub AddMember(wicId As String, householdId As String, firstName As String, dateOfBirth As Date, wicStatus As String, Optional certificationId As Integer = 0, Optional certEnd As Date = Nothing)
+        Exec("INSERT INTO MEMBER (STATEWICID, USERID, HOUSEHOLDID, AGENCYID, SERVICESITEID, APPLICATIONDATE, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER, RACEETHNICITY, WICSTATUS, TERMINATED, HIGHRISK, MEDICAID, ISSUANCEFREQUENCY, SSN, EXTERNALID, MEDICALHOMEID, FOLLOWUPTOPIC, CERTIFICATIONID, PENDINGCERTIFICATIONID, FIXEDLOCATIONID, MedicalClinicID, MedicalProviderID, VALIDCERTIFICATION, CERTIFICATIONDUEDATE, IDENTIFICATIONPROOF, RESIDENCYPROOF, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES ('{0}', 'clinic1', '{1}', '010', '011', '2026-01-05', 'Lee', '{2}', '', '{3:yyyy-MM-dd}', 'F', '1', '{4}', 'N', 'N', 'N', '1', '', '', 0, 0, {5}, 0, 0, 0, 0, '{6}', {7}, '1', '1', 'setup', '2026-01-05', 'N')",
+             wicId, householdId, firstName, dateOfBirth, wicStatus, certificationId, If(certificationId = 0, "N", "Y"), If(certificationId = 0, "NULL", certEnd.ToString("\'yyyy-MM-dd\'")))
+        Exec("INSERT INTO MEMBEROTHINFO (STATEWICID, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ('{0}', 'N', 'setup', '2026-01-05')", wicId)
+    End Sub
+End Class
+
+''' <summary>
+''' F2 Certify (045 frmCertifyApplicant, 062 frmCertificationRiskFactors): a certification started today as the folder
+''' starts it (SaveCertification, the member's pending certification), its end date (Participant.DetermineCertEndDate)
+''' and its risk factors (AssignRiskFactors).
+''' </summary>
+Public Class CertifyJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    Private Shared Function StartCertification(wicId As String, wicStatus As String, Optional pregnancyId As Integer = 0) As Participant
+        Dim agent = Instance.ParticipantServicesAgent()
+        Dim certification As New Certification
+        certification.StartDate = Today : certification.AgencyId = "010" : certification.ClinicId = "011" : certification.StateWicId = wicId
+        certification.WicStatusCode = wicStatus : certification.ResolveHighRisk = "1" : certification.PregnancyId = pregnancyId
+        certification = agent.SaveCertification(certification)
+        Dim member = agent.GetParticipant(wicId).Member
+        member.PendingCertificationId = certification.CertificationId
+        agent.SaveMember(member)
+        Return agent.GetParticipant(wicId)
+    End Function
+
+    ''' <summary>What frmCertificationRiskFactors hands AssignRiskFactors for a checked (or unchecked: deleted) risk factor of a pregnant woman.</summary>
+    Private Shared Function RiskFactor(code As String, priority As String, deleted As Boolean) As RiskFactorReference
+        Dim reference As New RiskFactorReference
+        reference.RiskFactorCode = code : reference.IsDeleted = deleted : reference.IsCpaAssigned = True : reference.AssignmentMethod = "C"
+        reference.WicStatusCode = "P" : reference.AgeCategoryCode = "1" : reference.PriorityCode = priority
+        reference.AmountBreastfeeding = "4" : reference.AmountBreastfeeding2 = "4"
+        Return reference
+    End Function
+
+    Private Shared Function Codes(certificationId As Integer) As IEnumerable(Of String)
+        Return Instance.ParticipantServicesAgent().GetCertificationRiskFactors(certificationId).Cast(Of WIC.Participant.RiskFactor)().Select(Function(r) r.RiskFactorCode).OrderBy(Function(c) c)
+    End Function
+
+    <Fact>
+    Public Sub AChildIsCertifiedForTwelveMonthsAPregnantWomanTo42DaysAfterDeliveryWithTheRiskFactorsAssigned()
+        AddHousehold("10000001")
+        AddMember("20000001", "10000001", "Ann", Today.AddYears(-30), "P")
+        AddMember("20000002", "10000001", "Cody", Today.AddYears(-2), "C")
+        Exec("INSERT INTO PREGNANCY (PREGNANCYID, STATEWICID, PREGRCDDATE, EXPDELIVDATE, BFAMTDURINGPREG, CREATEUSERID, CREATEDTTM) VALUES (501, '20000001', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '4', 'setup', '{0:yyyy-MM-dd}')", Today, Today.AddMonths(4))
+        Dim endDate As Date
+
+        StartCertification("20000002", "C").DetermineCertEndDate(endDate, False)
+        Assert.Equal(Today.AddMonths(12), endDate)
+
+        Dim woman = StartCertification("20000001", "P", 501)
+        woman.DetermineCertEndDate(endDate, False)
+        Assert.Equal(Today.AddMonths(4).AddDays(42), endDate)
+
+        Dim checkedRisks As New RiskFactorReferences
+        checkedRisks.Add(RiskFactor("331", "1", False))
+        checkedRisks.Add(RiskFactor("201", "1", False))
+        Instance.ParticipantServicesAgent().AssignRiskFactors("20000001", checkedRisks)
+        Assert.Equal({"201", "331"}, Codes(woman.Certification.CertificationId))
+
+        Dim unchecked As New RiskFactorReferences
+        unchecked.Add(RiskFactor("201", "1", True))
+        Instance.ParticipantServicesAgent().AssignRiskFactors("20000001", unchecked)
+        Assert.Equal({"331"}, Codes(woman.Certification.CertificationId))
+    End Sub
+
+End Class
+
+''' <summary>
+''' F5 Issue benefits (011 IssueChecks, 009 frmChecksIssuance through CheckProcess, saved by SaveFoodInstrumentIssuances)
+''' for a pregnant woman certified from the first of this month with a food prescription of milk and cereal.
+''' </summary>
+Public Class IssueBenefitsJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    ''' <summary>The state's food catalogue: milk (gallons) and cereal (ounces), with a pregnant woman's limits.</summary>
+    Private Sub AddFoodCatalogue()
+        Exec("INSERT INTO BASEFOODCATEGORY (BASEFOODCATEGORYID, DESCRIPTION, SORTVALUE, CREATEUSERID, CREATEDTTM) VALUES ('1', 'Milk', 1, 'setup', '2020-01-01')")
+        Exec("INSERT INTO BASEFOODCATEGORY (BASEFOODCATEGORYID, DESCRIPTION, SORTVALUE, CREATEUSERID, CREATEDTTM) VALUES ('2', 'Cereal', 2, 'setup', '2020-01-01')")
+        Exec("INSERT INTO FOODITEM (FOODITEMID, BASEFOODCATEGORYID, DESCRIPTION, ACTIVE, EFFECTIVEDATE, EXPIRATIONDATE, ISPACK, NUMBERINPACK, UNITOFMEASURE, DISTRIBUTIONRULE, CHECKNUMBER, PRORATE, REQUIRESMEDICALRX, ISENHBFONLY, SortOrder, CREATEUSERID, CREATEDTTM) VALUES (101, '1', 'Milk, gallon', 'Y', '2020-01-01', '2099-12-31', 'N', 1, 'GAL', '1', '1', 'N', 'N', 'N', 1, 'setup', '2020-01-01')")
+        Exec("INSERT INTO FOODITEM (FOODITEMID, BASEFOODCATEGORYID, DESCRIPTION, ACTIVE, EFFECTIVEDATE, EXPIRATIONDATE, ISPACK, NUMBERINPACK, UNITOFMEASURE, DISTRIBUTIONRULE, CHECKNUMBER, PRORATE, REQUIRESMEDICALRX, ISENHBFONLY, SortOrder, CREATEUSERID, CREATEDTTM) VALUES (102, '2', 'Cereal', 'Y', '2020-01-01', '2099-12-31', 'N', 1, 'OZ', '1', '1', 'N', 'N', 'N', 2, 'setup', '2020-01-01')")
+        Exec("INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active, CREATEUSERID, CREATEDTTM) VALUES ('P', '1', '1', '4', 'N', 4, 0, 4, 4, 2, 1, 1, '1', 'Y', 'setup', '2020-01-01')")
+        Exec("INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active, CREATEUSERID, CREATEDTTM) VALUES ('P', '1', '2', '4', 'N', 36, 0, 36, 36, 36, 12, 12, '1', 'Y', 'setup', '2020-01-01')")
+        Exec("INSERT INTO FOODDISTRIBUTIONITEM (DISTRIBUTIONITEMID, DESCRIPTION, ACTIVE, BASEFOODCATEGORYID, FOODCATEGORYCD, FOODSUBCATEGORYCD, EBTCATSUBCATUNITCONVERSION, AllowDirectShip, CREATEUSERID, CREATEDTTM) VALUES (201, 'Milk, 1 gallon', 'Y', '1', '01', '000', 1, 'N', 'setup', '2020-01-01')")
+        Exec("INSERT INTO FOODDISTRIBUTIONITEM (DISTRIBUTIONITEMID, DESCRIPTION, ACTIVE, BASEFOODCATEGORYID, FOODCATEGORYCD, FOODSUBCATEGORYCD, EBTCATSUBCATUNITCONVERSION, AllowDirectShip, CREATEUSERID, CREATEDTTM) VALUES (202, 'Cereal, 12 oz box', 'Y', '2', '02', '000', 1, 'N', 'setup', '2020-01-01')")
+        Exec("INSERT INTO ITEMPURCHASESIZE (ITEMPURCHASESIZEID, FOODITEMID, DISTRIBUTIONITEMID, QUANTITY, LINKAGETYPE, LINKEDDISTRIBUTIONITEMID, CONVERSIONFACTOR, CREATEUSERID, CREATEDTTM) VALUES (1, 101, 201, 1, '', 0, 1, 'setup', '2020-01-01')")
+        Exec("INSERT INTO ITEMPURCHASESIZE (ITEMPURCHASESIZEID, FOODITEMID, DISTRIBUTIONITEMID, QUANTITY, LINKAGETYPE, LINKEDDISTRIBUTIONITEMID, CONVERSIONFACTOR, CREATEUSERID, CREATEDTTM) VALUES (2, 102, 202, 12, '', 0, 1, 'setup', '2020-01-01')")
+    End Sub
+
+    ''' <summary>As frmChecksIssuance makes it for the clinic's household.</summary>
+    Private Shared Function NewCheckProcess() As WIC.Windows.FoodInstruments.CheckProcess
+        Dim process As New WIC.Windows.FoodInstruments.CheckProcess("011", "010")
+        Dim site As New WIC.Utilities.ServiceSite
+        site.AgencyId = "010" : site.ServiceSiteId = "011"
+        process.ServiceSite = site
+        process.IssuanceType = process.GetIssuanceTypeFromServiceSite("010", "011")
+        Return process
+    End Function
+
+    <Fact>
+    Public Sub APregnantWomanGetsOneSetForTheRestOfTheMonthAndIsRefusedASecondSetThatMonth()
+        Dim firstOfMonth As New Date(Today.Year, Today.Month, 1)
+        Dim monthEnd As Date = firstOfMonth.AddMonths(1).AddDays(-1)
+        AddHousehold("10000001")
+        AddMember("20000001", "10000001", "Ann", Today.AddYears(-30), "P", 1, firstOfMonth.AddMonths(6).AddDays(-1))
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, PREGNANCYID, AGENCYID, SERVICESITEID, CERTWICSTATUS, PHYSICALLYPRESENT, HIGHRISK, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (1, '20000001', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '1', 1, '010', '011', 'P', 'Y', 'N', 'setup', '{0:yyyy-MM-dd}', 'N')", firstOfMonth, firstOfMonth.AddMonths(6).AddDays(-1))
+        Exec("INSERT INTO PREGNANCY (PREGNANCYID, STATEWICID, PREGRCDDATE, INFODATE, LMPSTART, EXPDELIVDATE, EXPECTMULTIPLEBIRTHS, BFAMTDURINGPREG, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (1, '20000001', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '{2:yyyy-MM-dd}', 'N', '4', 'setup', '{0:yyyy-MM-dd}', 'N')", firstOfMonth, Today.AddMonths(-4), Today.AddMonths(5))
+        Exec("INSERT INTO FOODPRESCRIPTION (STATEWICID, PRESCRIPTIONDATE, WICSTATUS, FOODPRESCRIPTIONTYPEID, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ('20000001', '{0:yyyy-MM-dd}', 'P', 1, 'N', 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
+        Exec("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('20000001', '{0:yyyy-MM-dd}', 101, 4, 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
+        Exec("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('20000001', '{0:yyyy-MM-dd}', 102, 36, 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
+        Exec("INSERT INTO WICSTATUS (WICSTATUS, DESCRIPTION) VALUES ('P', 'Pregnant')")
+        AddFoodCatalogue()
+
+        Dim process = NewCheckProcess()
+        Dim members = process.DetermineBenefits(process.GetQualifiedMembers(process.GetMembersInfos("10000001"), False, False), DateTime.MinValue, False, False)
+        Dim benefit = members.Cast(Of WIC.FoodInstruments.MemberIssuance)().Single().BenefitsIssuanceSet.Cast(Of WIC.FoodInstruments.BenefitsIssuance)().Single()
+        Assert.Equal(Today, benefit.FDTU)
+        Assert.Equal(monthEnd, benefit.LDTU)
+        process.Mailed = False
+        Instance.FoodInstrumentServiceAgent().SaveFoodInstrumentIssuances(process.DistributeFoodInstrumentsForHousehold(members, False), False)
+
+        ' Back at the folder the same month: no set before this one's last day (on the month's last day the next month's may be issued).
+        process = NewCheckProcess()
+        Dim again = process.GetQualifiedMembers(process.GetMembersInfos("10000001"), False, False).Cast(Of WIC.FoodInstruments.MemberIssuance)().Single()
+        Assert.Equal(Today < monthEnd, again.DisplayAsError)
+    End Sub
+
+End Class
