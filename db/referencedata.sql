@@ -240,3 +240,18 @@ INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('Include
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CLN_UseCrystalReportCheckLayout', 'N', 'Checks print as PCL straight to the printer, not through the Crystal layout');
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CHECKOVERLAYID', '0', 'PCL overlay (form) macro printed under each check (0: none)');
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CREATEGENERALNOTEWHENMAILINGCHECKS', 'N', 'No general note is written when checks are mailed');
+
+-- Breastfeeding counselor contact topics (028 frmContact lists them from LocalReferenceData BFCONTACTTOPIC; a contact's
+-- topics, BFCOUNSELORCONTACTTOPIC, point at them; frmContactHistory names each topic by them).
+INSERT INTO BFCONTACTTOPIC (BFCONTACTTOPICID, DESCRIPTION, ACTIVE) VALUES (1, 'Latch and positioning', 'Y');
+INSERT INTO BFCONTACTTOPIC (BFCONTACTTOPICID, DESCRIPTION, ACTIVE) VALUES (2, 'Milk supply', 'Y');
+INSERT INTO BFCONTACTTOPIC (BFCONTACTTOPICID, DESCRIPTION, ACTIVE) VALUES (3, 'Returning to work or school', 'Y');
+INSERT INTO BFCONTACTTOPIC (BFCONTACTTOPICID, DESCRIPTION, ACTIVE) VALUES (4, 'Breast pump use', 'Y');
+-- Inventory item statuses (Dictionary INVITEMSTATUS = BreastpumpDisposition/InventoryDisposition; 051 InventoryManager
+-- writes C consigned, I issued, X retired; frmManageConsignedBreastpumps filters and shows the disposition by them).
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('INVITEMSTATUS', 'C', 'Consigned', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('INVITEMSTATUS', 'I', 'Issued', 2, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('INVITEMSTATUS', 'X', 'Retired', 3, 'Y', 'Y', 'N');
+-- YESNOBIT (the stand-in's 'Y'/'N' to bit lookup, see db/schema.sql)
+INSERT INTO YESNOBIT (CODE, FLAG) VALUES ('Y', 1);
+INSERT INTO YESNOBIT (CODE, FLAG) VALUES ('N', 0);

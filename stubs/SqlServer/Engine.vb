@@ -2,7 +2,8 @@
 ' Engine: runs a T-SQL batch statement by statement on one SQLite connection. It keeps the batch's variables
 ' (DECLARE, SET, SELECT @v = ...), runs IF/ELSE and BEGIN...END, calls procedures from db/procedures/<name>.sql
 ' (EXEC), keeps the transaction (BEGIN TRAN, COMMIT, ROLLBACK), runs ALTER INDEX ... REBUILD as REINDEX and hands
-' every other statement, rewritten, to SQLite, writing rows and counts as TDS tokens.
+' every other statement, rewritten, to SQLite, writing rows and counts as TDS tokens. #temp tables are SQLite TEMP
+' tables of the session's connection, dropped when a pooled connection is reset.
 
 Friend Class Variable
     ''' <summary>The declared T-SQL type in lower case; "" where none was declared.</summary>
@@ -37,6 +38,7 @@ Friend Class Engine
     Private mTranCount As Integer
     Private tranId As Long
     Private textColumns As HashSet(Of String)
+    Private dateColumns As HashSet(Of String)
     Private current As New Scope
 
     Public Sub New(ByVal conn As SqliteConnection, ByVal dbName As String)
@@ -53,8 +55,9 @@ Friend Class Engine
     Public Function IsTextColumn(ByVal name As String) As Boolean Implements IRewriteContext.IsTextColumn
         If textColumns Is Nothing Then
             textColumns = New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+            dateColumns = New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
             Dim tables As New List(Of String)
-            Using cmd As New SqliteCommand("SELECT name FROM sqlite_master WHERE type IN ('table','view')", Conn)
+            Using cmd As New SqliteCommand("SELECT name FROM sqlite_master WHERE type IN ('table','view') UNION SELECT name FROM sqlite_temp_master WHERE type = 'table'", Conn)
                 Using r = cmd.ExecuteReader()
                     While r.Read()
                         tables.Add(r.GetString(0))
@@ -67,12 +70,25 @@ Friend Class Engine
                         While r.Read()
                             Dim typ As String = Convert.ToString(r.GetValue(2)).ToUpperInvariant()
                             If typ.Contains("CHAR") OrElse typ.Contains("TEXT") OrElse typ = "SYSNAME" Then textColumns.Add(Convert.ToString(r.GetValue(1)))
+                            If typ.Contains("DATE") Then dateColumns.Add(Convert.ToString(r.GetValue(1)))
                         End While
                     End Using
                 End Using
             Next
         End If
         Return textColumns.Contains(name)
+    End Function
+
+    ''' <summary>A column some table declares datetime, smalldatetime, date or datetime2.</summary>
+    Public Function IsDateColumn(ByVal name As String) As Boolean Implements IRewriteContext.IsDateColumn
+        IsTextColumn(name)
+        Return dateColumns.Contains(name)
+    End Function
+
+    Public Function IsDateVar(ByVal name As String) As Boolean Implements IRewriteContext.IsDateVar
+        Dim v As Variable = Nothing
+        If Not current.Vars.TryGetValue(name, v) Then Return False
+        Return v.TypeName.Contains("date") OrElse (v.TypeName = "" AndAlso TypeOf v.Value Is Date)
     End Function
 
     Public Function IsTextVar(ByVal name As String) As Boolean Implements IRewriteContext.IsTextVar
@@ -285,7 +301,9 @@ Friend Class Engine
     ''' <summary>Runs a statement on SQLite and gives back its rows with column types.</summary>
     Private Function Fetch(ByVal toks As List(Of Tok), ByVal sc As Scope, ByRef cols As List(Of ColInfo), ByRef affected As Integer) As List(Of Object())
         Dim rows As New List(Of Object())
-        Using cmd = MakeCommand(TSql.Rewrite(toks, Me), toks, sc)
+        Dim sql As String = TSql.Rewrite(toks, Me)
+        If sql.TrimStart().StartsWith("CREATE", StringComparison.OrdinalIgnoreCase) Then textColumns = Nothing   ' SELECT ... INTO
+        Using cmd = MakeCommand(sql, toks, sc)
             Using r = Sqlite(Function() cmd.ExecuteReader())
                 Dim n As Integer = r.FieldCount
                 affected = r.RecordsAffected
@@ -575,6 +593,23 @@ Friend Class Engine
     Public Sub Reset(ByVal keepTransaction As Boolean)
         If mTranCount > 0 AndAlso Not keepTransaction Then RollbackTran()
         NoCount = False
+        If Not keepTransaction Then DropTempTables()
+    End Sub
+
+    ''' <summary>A reset session starts without the #temp tables of the one before, as on SQL Server.</summary>
+    Private Sub DropTempTables()
+        Dim names As New List(Of String)
+        Using cmd As New SqliteCommand("SELECT name FROM sqlite_temp_master WHERE type = 'table'", Conn)
+            Using r = cmd.ExecuteReader()
+                While r.Read()
+                    names.Add(r.GetString(0))
+                End While
+            End Using
+        End Using
+        For Each n In names
+            RunSql("DROP TABLE temp.""" & n.Replace("""", """""") & """")
+        Next
+        If names.Count > 0 Then textColumns = Nothing
     End Sub
 
     Public Sub Close()

@@ -1,6 +1,7 @@
 ' SqlServerStandIn: a plain stand-in of the SQL Server database server for this project's runs and tests.
 ' SqlFunctions: the T-SQL functions SQLite lacks, added to SQLite under their T-SQL names (or the tsql_ names
 ' the rewriter gives them). Dates are kept as text 'yyyy-MM-dd HH:mm:ss.fff'.
+' STUFF, tsql_dateplus (a datetime + text, as the rewriter makes it) and tsql_xml_concat (FOR XML PATH('')) too.
 
 Friend Module SqlFunctions
 
@@ -345,6 +346,96 @@ Friend Module SqlFunctions
             Dim s As String = Str(args(1))
             If start > s.Length Then Return 0L
             Return CLng(s.IndexOf(Str(args(0)), start - 1, StringComparison.OrdinalIgnoreCase) + 1)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' STUFF(text, start, length, replace): the text with length characters from start (1-based) taken out and
+    ''' replace put in their place. As SQL Server: NULL when start is below 1 or past the text's end, or length is
+    ''' below 0; a length past the end takes out the rest; a NULL replace only takes out.
+    ''' </summary>
+    <SqliteFunction(Name:="stuff", Arguments:=4, FuncType:=FunctionType.Scalar)>
+    Public Class FnStuff
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            If IsNull(args(0), args(1), args(2)) Then Return DBNull.Value
+            Dim s As String = Str(args(0))
+            Dim start As Long = Convert.ToInt64(args(1), CultureInfo.InvariantCulture)
+            Dim n As Long = Convert.ToInt64(args(2), CultureInfo.InvariantCulture)
+            If start < 1 OrElse start > s.Length OrElse n < 0 Then Return DBNull.Value
+            Dim put As String = If(IsNull(args(3)), "", Str(args(3)))
+            Dim cut As Integer = CInt(Math.Min(n, s.Length - start + 1))
+            Return s.Substring(0, CInt(start) - 1) & put & s.Substring(CInt(start) - 1 + cut)
+        End Function
+    End Class
+
+    Private ReadOnly TimeFormats As String() = {"H:mm", "H:mm:ss", "H:mm:ss.FFFFFFF", "h:mmtt", "h:mm tt", "h:mm:sstt", "h:mm:ss tt"}
+
+    ''' <summary>
+    ''' A datetime plus a text, as SQL Server adds them: the text becomes a datetime (a time alone, '09:00', is that
+    ''' time on 1900-01-01, day 0) and the two are added as days since 1900-01-01. So APPOINTMENTDATE + '09:00' is
+    ''' that date at 09:00. Either argument may be the text; NULL when either is NULL.
+    ''' </summary>
+    Public Function DatePlus(ByVal a As Object, ByVal b As Object) As Object
+        If IsNull(a, b) Then Return DBNull.Value
+        Dim base As New Date(1900, 1, 1)
+        Return FormatDate(base.Add(DaysOf(a) - base).Add(DaysOf(b) - base))
+    End Function
+
+    Private Function DaysOf(ByVal v As Object) As Date
+        If TypeOf v Is String Then
+            Dim d As Date
+            If Date.TryParseExact(CStr(v).Trim(), TimeFormats, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return New Date(1900, 1, 1).Add(d.TimeOfDay)
+        End If
+        Return CDate(ToDate(v))
+    End Function
+
+    <SqliteFunction(Name:="tsql_dateplus", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Public Class FnDatePlus
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            Return DatePlus(args(0), args(1))
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' tsql_xml_concat(escape, value, dir1, key1, ...): the aggregate the rewriter puts for FOR XML PATH(''): the
+    ''' rows' values (NULLs left out) joined without separator in the order of the keys ('A' ascending, 'D'
+    ''' descending; text without regard to case), XML-escaped when escape is 1; NULL for no rows.
+    ''' </summary>
+    <SqliteFunction(Name:="tsql_xml_concat", Arguments:=-1, FuncType:=FunctionType.Aggregate)>
+    Public Class FnXmlConcat
+        Inherits SqliteFunction
+        Public Overrides Sub [Step](ByVal args() As Object, ByVal stepNumber As Integer, ByRef contextData As Object)
+            If contextData Is Nothing Then contextData = New List(Of Object())
+            CType(contextData, List(Of Object())).Add(CType(args.Clone(), Object()))
+        End Sub
+
+        Public Overrides Function Final(ByVal contextData As Object) As Object
+            Dim rows = TryCast(contextData, List(Of Object()))
+            If rows Is Nothing OrElse rows.Count = 0 Then Return DBNull.Value
+            rows.Sort(Function(a, b)
+                          For k = 2 To a.Length - 2 Step 2
+                              Dim r As Integer = CompareValues(a(k + 1), b(k + 1))
+                              If r <> 0 Then Return If(Str(a(k)) = "D", -r, r)
+                          Next
+                          Return 0
+                      End Function)
+            Dim sb As New StringBuilder
+            For Each r In rows
+                If IsNull(r(1)) Then Continue For
+                Dim v As String = Str(r(1))
+                If Convert.ToInt64(r(0)) = 1 Then v = v.Replace("&", "&amp;").Replace("<", "&lt;").Replace(">", "&gt;")
+                sb.Append(v)
+            Next
+            Return sb.ToString()
+        End Function
+
+        Private Shared Function CompareValues(ByVal a As Object, ByVal b As Object) As Integer
+            If IsNull(a) Then Return If(IsNull(b), 0, -1)
+            If IsNull(b) Then Return 1
+            If TypeOf a Is String OrElse TypeOf b Is String Then Return String.Compare(Str(a), Str(b), StringComparison.OrdinalIgnoreCase)
+            Return Convert.ToDouble(a, CultureInfo.InvariantCulture).CompareTo(Convert.ToDouble(b, CultureInfo.InvariantCulture))
         End Function
     End Class
 

@@ -1,8 +1,10 @@
 ' SqlServerStandIn: a plain stand-in of the SQL Server database server for this project's runs and tests.
 ' TSql: reads T-SQL into tokens, splits a batch into statements, and rewrites token by token only what SQLite
 ' does not take: owner prefixes (dbo.), [names], TOP n, ISNULL, LEFT/RIGHT, CONVERT and CAST, the date-part
-' argument of DATEADD/DATEDIFF/DATEPART, + on strings, SCOPE_IDENTITY/@@IDENTITY, table hints, INSERT without INTO,
-' and, in CREATE TABLE, an IDENTITY column (made the table's rowid, so SQLite numbers the rows).
+' argument of DATEADD/DATEDIFF/DATEPART, + on strings, a datetime + a text (a date addition, not a concatenation),
+' SCOPE_IDENTITY/@@IDENTITY, table hints, INSERT without INTO, #temp tables (SQLite TEMP tables of the session,
+' SELECT ... INTO #t made CREATE TEMP TABLE "#t" AS SELECT ...), and, in CREATE TABLE, an IDENTITY column (made the
+' table's rowid, so SQLite numbers the rows).
 
 Friend Enum TK
     Space
@@ -60,6 +62,8 @@ End Class
 Friend Interface IRewriteContext
     Function IsTextColumn(ByVal name As String) As Boolean
     Function IsTextVar(ByVal name As String) As Boolean
+    Function IsDateColumn(ByVal name As String) As Boolean
+    Function IsDateVar(ByVal name As String) As Boolean
     ReadOnly Property TranCount As Integer
 End Interface
 
@@ -71,7 +75,8 @@ Friend Module TSql
     Private ReadOnly NotOperand As String() = {"SELECT", "WHERE", "AND", "OR", "NOT", "THEN", "ELSE", "WHEN", "ON", "SET",
         "RETURN", "IN", "IS", "LIKE", "BY", "AS", "CASE", "VALUES", "FROM", "HAVING", "BETWEEN", "PRINT", "IF", "EXISTS"}
     Private ReadOnly StringFunctions As String() = {"LTRIM", "RTRIM", "TRIM", "UPPER", "LOWER", "SUBSTR", "SUBSTRING",
-        "REPLACE", "TSQL_LEFT", "TSQL_RIGHT", "CHAR", "NCHAR", "SPACE", "REPLICATE", "STR", "DATENAME", "NEWID"}
+        "REPLACE", "TSQL_LEFT", "TSQL_RIGHT", "CHAR", "NCHAR", "SPACE", "REPLICATE", "STR", "DATENAME", "NEWID", "STUFF"}
+    Private ReadOnly DateFunctions As String() = {"GETDATE", "GETUTCDATE", "DATEADD", "TSQL_DATEPLUS"}
 
     Private Function IsWordChar(ByVal c As Char) As Boolean
         Return Char.IsLetterOrDigit(c) OrElse c = "_"c OrElse c = "$"c OrElse c = "#"c OrElse c = "@"c
@@ -290,6 +295,7 @@ Friend Module TSql
         Dim curKw As String = ""
         Dim depth, caseDepth As Integer
         Dim hasValues, hasSet As Boolean
+        Dim words As Integer
         Dim prev As Tok = Nothing
         Dim flush = Sub()
                         If cur.Any(Function(x) x.Kind <> TK.Space) Then result.Add(cur)
@@ -297,6 +303,7 @@ Friend Module TSql
                         curKw = ""
                         hasValues = False
                         hasSet = False
+                        words = 0
                     End Sub
         For Each t In toks
             If t.Kind = TK.LParen Then depth += 1
@@ -321,6 +328,9 @@ Friend Module TSql
                 If u = "VALUES" Then hasValues = True
                 If u = "SET" Then hasSet = True
                 If curKw = "" Then curKw = u
+                ' CREATE TABLE (#t) ends where the next statement starts, as other statements do
+                If curKw = "CREATE" AndAlso u = "TABLE" AndAlso words = 1 Then curKw = "CREATE TABLE"
+                words += 1
             End If
             cur.Add(t)
             If t.Kind <> TK.Space Then prev = t
@@ -384,6 +394,8 @@ Friend Module TSql
 
     Public Function Rewrite(ByVal src As List(Of Tok), ByVal ctx As IRewriteContext) As String
         Dim L As New List(Of Tok)(src)
+        SelectInto(L)
+        ForXmlPath(L)
         Dim limits As New List(Of KeyValuePair(Of Integer, String))
         Dim depth As Integer = 0
         Dim isCreateTable As Boolean = FirstWord(L) = "CREATE" AndAlso FirstWord(L, 1) = "TABLE"
@@ -432,6 +444,14 @@ Friend Module TSql
                         Case Else : Throw New SqlError(137, "Must declare the scalar variable """ & t.Text & """.")
                     End Select
                 Case TK.Word, TK.Quoted
+                    If t.Kind = TK.Word AndAlso t.Text.StartsWith("#") Then
+                        ' a #temp table: SQLite takes the name quoted; CREATE TABLE #t makes a TEMP table, which
+                        ' lives as long as the session's connection (and is dropped when a pooled one is reset)
+                        L(i) = New Tok(TK.Quoted, """" & t.Text & """")
+                        If isCreateTable AndAlso pv >= 0 AndAlso L(pv).Isw("TABLE") AndAlso PrevSig(L, pv) >= 0 AndAlso L(PrevSig(L, pv)).Isw("CREATE") Then L.Insert(pv, W("TEMP "))
+                        i += 1
+                        Continue While
+                    End If
                     If isCreateTable AndAlso t.Isw("IDENTITY") AndAlso pv >= 0 Then
                         ' An IDENTITY column (int IDENTITY(1,1)) becomes an INTEGER column that is the table's rowid:
                         ' a row inserted without it gets the next number, which @@IDENTITY and SCOPE_IDENTITY()
@@ -529,6 +549,10 @@ Friend Module TSql
                                 Case "INSERT"
                                     If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("INTO", "OR") Then L.Insert(nx, W("INTO "))
                                 Case "DELETE"
+                                    If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("FROM") AndAlso DeleteFromJoin(L, i, nx) Then
+                                        i += 1
+                                        Continue While
+                                    End If
                                     If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("FROM") Then L.Insert(nx, W("FROM "))
                             End Select
                         End If
@@ -546,8 +570,215 @@ Friend Module TSql
         For Each kv In limits
             L.Add(New Tok(TK.Space, " LIMIT " & kv.Value))
         Next
+        DatePlus(L, ctx)
         Concatenation(L, ctx)
         Return Join(L)
+    End Function
+
+    ''' <summary>
+    ''' DELETE a FROM t a [JOIN ...] WHERE ... (a: t's aliasName or t's name) becomes DELETE FROM t WHERE rowid IN
+    ''' (SELECT a.rowid FROM t a [JOIN ...] WHERE ...); False, and nothing changed, for another DELETE.
+    ''' </summary>
+    Private Function DeleteFromJoin(ByVal L As List(Of Tok), ByVal del As Integer, ByVal target As Integer) As Boolean
+        Dim tEnd As Integer = target
+        While tEnd + 2 < L.Count AndAlso L(tEnd + 1).Kind = TK.Dot AndAlso L(tEnd + 2).IsName
+            tEnd += 2
+        End While
+        Dim f As Integer = NextSig(L, tEnd)
+        If f >= L.Count OrElse Not L(f).Isw("FROM") Then Return False
+        Dim aliasName As String = L(tEnd).Name
+        Dim table As List(Of Tok) = Nothing
+        Dim d As Integer = 0
+        For k = f + 1 To L.Count - 1
+            If L(k).Kind = TK.LParen Then d += 1
+            If L(k).Kind = TK.RParen Then d -= 1
+            If L(k).Isw("WHERE") AndAlso d = 0 Then Exit For
+            If d <> 0 OrElse Not L(k).IsName OrElse L(k).Isw("AS", "JOIN", "INNER", "LEFT", "OUTER", "ON") Then Continue For
+            If PrevSig(L, k) >= 0 AndAlso L(PrevSig(L, k)).Kind = TK.Dot Then Continue For
+            Dim e As Integer = k
+            While e + 2 < L.Count AndAlso L(e + 1).Kind = TK.Dot AndAlso L(e + 2).IsName
+                e += 2
+            End While
+            Dim a As Integer = NextSig(L, e)
+            If a < L.Count AndAlso L(a).Isw("AS") Then a = NextSig(L, a)
+            Dim named As Boolean = L(e).Name.Equals(aliasName, StringComparison.OrdinalIgnoreCase)
+            Dim aliased As Boolean = a < L.Count AndAlso L(a).IsName AndAlso L(a).Name.Equals(aliasName, StringComparison.OrdinalIgnoreCase)
+            If named OrElse aliased Then
+                table = L.GetRange(k, e - k + 1)
+                Exit For
+            End If
+        Next
+        If table Is Nothing Then Return False
+        Dim targetToks As List(Of Tok) = L.GetRange(target, tEnd - target + 1)
+        Dim head As New List(Of Tok) From {New Tok(TK.Space, " "), W("FROM"), New Tok(TK.Space, " ")}
+        head.AddRange(table)
+        head.AddRange({New Tok(TK.Space, " "), W("WHERE"), New Tok(TK.Space, " "), W("rowid"), New Tok(TK.Space, " "), W("IN"), New Tok(TK.Space, " "),
+                       New Tok(TK.LParen, "("), W("SELECT"), New Tok(TK.Space, " ")})
+        head.AddRange(targetToks)
+        head.AddRange({New Tok(TK.Dot, "."), W("rowid"), New Tok(TK.Space, " ")})
+        L.RemoveRange(target, tEnd - target + 1)
+        L.InsertRange(del + 1, head)
+        L.Add(New Tok(TK.RParen, ")"))
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The string concatenation idiom (SELECT ',' + x FROM ... WHERE ... ORDER BY k FOR XML PATH('')[, TYPE])
+    ''' [.value('.', 'NVARCHAR(MAX)')] becomes (SELECT tsql_xml_concat(escape, ',' + x, 'A', k) FROM ... WHERE ...):
+    ''' the values of the rows joined in the ORDER BY's order, NULL for no rows, with &amp; &lt; &gt; written as XML
+    ''' writes them unless TYPE ... .value() reads them back. Only the unnamed-column form PATH('') is taken.
+    ''' </summary>
+    Private Sub ForXmlPath(ByVal L As List(Of Tok))
+        Dim f As Integer = L.FindIndex(Function(t) t.Isw("FOR"))
+        While f >= 0
+            Dim x As Integer = NextSig(L, f)
+            If x >= L.Count OrElse Not L(x).Isw("XML") Then
+                f = L.FindIndex(f + 1, Function(t) t.Isw("FOR"))
+                Continue While
+            End If
+            ' the subquery's parentheses around FOR XML
+            Dim o As Integer = -1
+            Dim d As Integer = 0
+            For k = f - 1 To 0 Step -1
+                If L(k).Kind = TK.RParen Then d += 1
+                If L(k).Kind = TK.LParen Then
+                    If d = 0 Then
+                        o = k
+                        Exit For
+                    End If
+                    d -= 1
+                End If
+            Next
+            Dim sel As Integer = If(o >= 0, NextSig(L, o), -1)
+            If o < 0 OrElse sel >= L.Count OrElse Not L(sel).Isw("SELECT") Then Throw New SqlError(40000, "The SQL Server stand-in runs FOR XML only as (SELECT ... FOR XML PATH('')).")
+            Dim c As Integer = MatchParen(L, o)
+            Dim escape As Boolean = True
+            Dim dv As Integer = NextSig(L, c)
+            If dv + 2 < L.Count AndAlso L(dv).Kind = TK.Dot AndAlso L(NextSig(L, dv)).Isw("VALUE") Then
+                Dim vo As Integer = NextSig(L, NextSig(L, dv))
+                If vo < L.Count AndAlso L(vo).Kind = TK.LParen Then
+                    L.RemoveRange(c + 1, MatchParen(L, vo) - c)
+                    escape = False
+                End If
+            End If
+            ' the select list up to FROM, the ORDER BY keys, the rest between
+            Dim fromAt, orderAt As Integer
+            fromAt = -1 : orderAt = -1
+            d = 0
+            For k = sel + 1 To f - 1
+                If L(k).Kind = TK.LParen Then d += 1
+                If L(k).Kind = TK.RParen Then d -= 1
+                If d <> 0 Then Continue For
+                If fromAt < 0 AndAlso L(k).Isw("FROM") Then fromAt = k
+                If L(k).Isw("ORDER") Then orderAt = k
+            Next
+            If fromAt < 0 Then fromAt = f
+            Dim args As New List(Of Tok) From {W("tsql_xml_concat"), New Tok(TK.LParen, "("), New Tok(TK.Num, If(escape, "1", "0")), New Tok(TK.Comma, ",")}
+            args.AddRange(L.GetRange(sel + 1, fromAt - sel - 1))
+            Dim restEnd As Integer = If(orderAt >= 0, orderAt, f)
+            If orderAt >= 0 Then
+                Dim keys = SplitCommas(L.GetRange(NextSig(L, orderAt) + 1, f - NextSig(L, orderAt) - 1))
+                For Each key In keys
+                    Dim sig = key.Where(Function(t) t.Kind <> TK.Space).ToList()
+                    Dim desc As Boolean = sig.Count > 0 AndAlso sig(sig.Count - 1).Isw("DESC")
+                    If sig.Count > 0 AndAlso sig(sig.Count - 1).Isw("ASC", "DESC") Then sig.RemoveAt(sig.Count - 1)
+                    args.AddRange({New Tok(TK.Comma, ","), New Tok(TK.Str, If(desc, "'D'", "'A'")), New Tok(TK.Comma, ",")})
+                    args.AddRange(sig.SelectMany(Function(t) {t, New Tok(TK.Space, " ")}))
+                Next
+            End If
+            args.Add(New Tok(TK.RParen, ")"))
+            args.Add(New Tok(TK.Space, " "))
+            args.AddRange(L.GetRange(fromAt, restEnd - fromAt))
+            L.RemoveRange(sel + 1, c - sel - 1)
+            L.Insert(sel + 1, New Tok(TK.Space, " "))
+            L.InsertRange(sel + 2, args)
+            f = L.FindIndex(sel, Function(t) t.Isw("FOR"))
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' SELECT list INTO t FROM ... becomes CREATE TABLE t AS SELECT list FROM ... (CREATE TEMP TABLE for a #temp
+    ''' table, so that the session's later batches find it until it is dropped or the session ends).
+    ''' </summary>
+    Private Sub SelectInto(ByVal L As List(Of Tok))
+        Dim s As Integer = NextSig(L, -1)
+        If s >= L.Count OrElse Not L(s).Isw("SELECT") Then Return
+        Dim d As Integer = 0
+        For k = s + 1 To L.Count - 1
+            If L(k).Kind = TK.LParen Then d += 1
+            If L(k).Kind = TK.RParen Then d -= 1
+            If d <> 0 Then Continue For
+            If L(k).Isw("FROM", "WHERE", "UNION", "GROUP", "ORDER") Then Return
+            If L(k).Isw("INTO") Then
+                Dim last As Integer = NextSig(L, k)
+                If last >= L.Count OrElse Not L(last).IsName Then Return
+                While last + 2 < L.Count AndAlso L(last + 1).Kind = TK.Dot AndAlso L(last + 2).IsName
+                    last += 2
+                End While
+                Dim name As List(Of Tok) = L.GetRange(NextSig(L, k), last - NextSig(L, k) + 1)
+                Dim isTemp As Boolean = name(name.Count - 1).Text.StartsWith("#")
+                L.RemoveRange(k, last - k + 1)
+                L.Insert(k, New Tok(TK.Space, " "))
+                Dim head As New List(Of Tok) From {W("CREATE"), New Tok(TK.Space, " ")}
+                If isTemp Then head.AddRange({W("TEMP"), New Tok(TK.Space, " ")})
+                head.AddRange({W("TABLE"), New Tok(TK.Space, " ")})
+                head.AddRange(name)
+                head.AddRange({New Tok(TK.Space, " "), W("AS"), New Tok(TK.Space, " ")})
+                L.InsertRange(s, head)
+                Return
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' SQL Server adds a datetime and a text as dates: the text is made a datetime (a time alone is that time on
+    ''' day 0, 1900-01-01) and added, so APPOINTMENTDATE + '09:00' is that date at 09:00. Each a + b whose one
+    ''' operand is a datetime (a datetime column, variable or date function) and the other a string becomes
+    ''' tsql_dateplus(a, b); string + string stays a concatenation.
+    ''' </summary>
+    Private Sub DatePlus(ByVal L As List(Of Tok), ByVal ctx As IRewriteContext)
+        Dim k As Integer = 0
+        While k < L.Count
+            If L(k).Kind = TK.Op AndAlso L(k).Text = "+" Then
+                Dim le As Integer = PrevSig(L, k)
+                Dim rs As Integer = NextSig(L, k)
+                If le >= 0 AndAlso rs < L.Count AndAlso IsOperandEnd(L(le)) Then
+                    Dim ls As Integer = OperandStart(L, le)
+                    Dim re As Integer = OperandEnd(L, rs)
+                    If (IsDatey(L, ls, le, ctx) AndAlso IsStringy(L, rs, re, ctx)) OrElse (IsStringy(L, ls, le, ctx) AndAlso IsDatey(L, rs, re, ctx)) Then
+                        L.Insert(re + 1, New Tok(TK.RParen, ")"))
+                        L(k) = New Tok(TK.Comma, ",")
+                        L.Insert(ls, New Tok(TK.LParen, "("))
+                        L.Insert(ls, W("tsql_dateplus"))
+                        k = ls
+                        Continue While
+                    End If
+                End If
+            End If
+            k += 1
+        End While
+    End Sub
+
+    Private Function IsDatey(ByVal L As List(Of Tok), ByVal a As Integer, ByVal b As Integer, ByVal ctx As IRewriteContext) As Boolean
+        If a < 0 OrElse a >= L.Count Then Return False
+        Dim t As Tok = L(a)
+        If t.Kind = TK.Var Then Return ctx.IsDateVar(t.Text)
+        If t.Kind = TK.LParen Then
+            Dim f As Integer = NextSig(L, a)
+            Return f < b AndAlso IsDatey(L, f, OperandEnd(L, f), ctx)
+        End If
+        Dim n As Integer = NextSig(L, a)
+        If t.Kind = TK.Word AndAlso n < L.Count AndAlso L(n).Kind = TK.LParen Then
+            Dim f As Integer = NextSig(L, n)
+            If f >= L.Count Then Return False
+            Select Case t.Up
+                Case "TSQL_CONVERT" : Return L(f).Text.ToUpperInvariant().Contains("DATE")
+                Case "IFNULL", "COALESCE", "MAX", "MIN" : Return IsDatey(L, f, OperandEnd(L, f), ctx)
+            End Select
+            Return DateFunctions.Contains(t.Up)
+        End If
+        If t.IsName Then Return ctx.IsDateColumn(L(b).Name) AndAlso Not ctx.IsTextColumn(L(b).Name)
+        Return False
     End Function
 
     ''' <summary>

@@ -1,0 +1,36 @@
+Imports WIC.ServiceAgents
+
+''' <summary>
+''' P4 Appointments (005 frmAppointmentScheduling): before every booking the window asks the calendar agent whether
+''' the member already has an appointment overlapping the new one (IsAppointmentScheduledByStatewicid, the time as
+''' HHmm). Its SQL adds the stored time, STUFF'ed to 'HH:mm', to the appointment's date as SQL Server does.
+''' </summary>
+Public Class AppointmentBookingJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub AMemberBookedAtADateAndTimeIsFoundScheduledThenAndNotAtAnotherTime()
+        AddHousehold("10000002")
+        AddMember("20000002", "10000002", "Dana", Today.AddYears(-3), "C")
+        Exec("INSERT INTO APPOINTMENTTYPE (APPOINTMENTTYPEID, AGENCYID, DESCRIPTION, SHORTDESCRIPTION) VALUES (1, '010', 'Certification', 'CERT')")
+        Exec("INSERT INTO APPOINTMENTRESOURCE (APPOINTMENTRESOURCEID, AGENCYID, NAME, RESOURCELEVEL, APPOINTMENTSVIEWABLE, ACTIVE, SortOrder) VALUES (1, '010', 'Nurse', 'C', 'Y', 'Y', 1)")
+        Dim calendar = Instance.CalendarServicesAgent()
+        Dim appointment As New WIC.Calendar.Appointment
+        appointment.AgencyId = "010" : appointment.ClinicId = "011" : appointment.AppointmentTypeId = 1 : appointment.ResourceId = 1 : appointment.ResourceColumn = 1
+        appointment.ApptDate = Today.AddDays(7) : appointment.AppointmentTime = "0930" : appointment.Duration = 30
+        appointment.HouseholdId = "10000002" : appointment.StateWicId = "20000002"
+        calendar.SaveAppointment(appointment)
+
+        ' As frmAppointmentScheduling asks: the active day's date, the slot's time as HHmm, the chosen duration.
+        Assert.True(calendar.IsAppointmentScheduledByStatewicid("20000002", Today.AddDays(7), "0930", 30))
+        Assert.True(calendar.IsAppointmentScheduledByStatewicid("20000002", Today.AddDays(7), "0945", 15))
+        Assert.False(calendar.IsAppointmentScheduledByStatewicid("20000002", Today.AddDays(7), "1000", 30))
+        Assert.False(calendar.IsAppointmentScheduledByStatewicid("20000002", Today.AddDays(8), "0930", 30))
+    End Sub
+
+End Class

@@ -1,0 +1,113 @@
+Imports WIC.Participant
+Imports WIC.ServiceAgents
+Imports WIC.Shared.Security
+
+''' <summary>
+''' P6 Manage the waiting list (062 frmWaitingListManager; applicants put on it by 030 frmPrescreenApplicant): an entry
+''' added (SaveWaitingList(WaitingList)) is listed (GetWaitingListItems) until it is removed with a reason
+''' (SaveWaitingList with reasonRemoved) or activated (DeleteWaitingList), and activating with a notice queues her
+''' activation notice (GetWaitingListActivationListItems); "may be eligible as of" keeps the best priority still waiting.
+''' </summary>
+Public Class WaitingListJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    ''' <summary>As frmPrescreenApplicant fills the entry in when the applicant is put on the list.</summary>
+    Private Shared Sub PutOnList(wicId As String, priority As String)
+        Dim entry As New WaitingList
+        entry.StateWicId = wicId : entry.AddedDate = Date.Now : entry.Priority = priority : entry.HasVocdocument = False
+        entry.ModifyUserId = ApplicationManager.CurrentStaffMember.Identity.Name
+        Instance.ParticipantServicesAgent().SaveWaitingList(entry)
+    End Sub
+
+    Private Shared Function Listed() As List(Of WaitingListItem)
+        Return Instance.ParticipantServicesAgent().GetWaitingListItems().Cast(Of WaitingListItem)().OrderBy(Function(i) i.StateWicId).ToList()
+    End Function
+
+    <Fact>
+    Public Sub AnEntryIsListedUntilRemovedOrActivatedAndActivatingQueuesHerNotice()
+        AddHousehold("10000001")
+        AddMember("20000001", "10000001", "Ann", Today.AddYears(-30), "P")
+        AddMember("20000002", "10000001", "Cody", Today.AddYears(-2), "C")
+        AddMember("20000003", "10000001", "Dee", Today.AddYears(-1), "C")
+        PutOnList("20000001", "1") : PutOnList("20000002", "3") : PutOnList("20000003", "5")
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        Dim items = Listed()
+        Assert.Equal({"20000001", "20000002", "20000003"}, items.Select(Function(i) i.StateWicId))
+        Assert.Equal({"1", "3", "5"}, items.Select(Function(i) i.Priority))
+        Assert.Equal("Lee, Ann", items(0).ParticipantName)
+        Assert.Equal("011", items(0).ClinicId)
+        Assert.Equal("1", agent.GetLowestUnservedPriority(Today.AddDays(30)))
+
+        agent.SaveWaitingList(items(1).StateWicId, items(1).AddedDate, "A")                  ' Remove, with a reason
+        agent.DeleteWaitingList(items(0).StateWicId, items(0).AddedDate, True)              ' Activate, notice queued
+
+        Assert.Equal({"20000003"}, Listed().Select(Function(i) i.StateWicId))
+        Assert.Equal("5", agent.GetLowestUnservedPriority(Today.AddDays(30)))
+        Dim notices = agent.GetWaitingListActivationListItems(String.Empty).Cast(Of WaitingListActivationListItem)().ToList()
+        Assert.Equal({"20000001"}, notices.Select(Function(n) n.StateWicId))
+        Assert.Equal("Capital City", notices(0).HouseholdCity)
+        Assert.True(notices(0).IsActivationNoticeQueued)
+    End Sub
+End Class
+
+''' <summary>
+''' F11 End participation (011 frmTerminateParticipant; Reinstate in frmParticipantFolder.ReinstateParticipant): a
+''' participant terminated with a reason (SaveParticipant) is stored terminated with her certification ended for that
+''' reason, and reinstating her (GetMember, GetCertification, SaveParticipant) undoes both.
+''' </summary>
+Public Class TerminationJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub ATerminatedParticipantKeepsHerReasonUntilReinstated()
+        AddHousehold("10000011")
+        AddMember("20000011", "10000011", "Eve", Today.AddYears(-25), "P", 1, Today.AddMonths(5))
+        Exec("INSERT INTO PREGNANCY (PREGNANCYID, STATEWICID, PREGRCDDATE, EXPDELIVDATE, BFAMTDURINGPREG, CREATEUSERID, CREATEDTTM) VALUES (501, '20000011', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '4', 'setup', '{0:yyyy-MM-dd}')", Today.AddMonths(-1), Today.AddMonths(4))
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, PREGNANCYID, AGENCYID, SERVICESITEID, CERTWICSTATUS, PHYSICALLYPRESENT, HIGHRISK, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (1, '20000011', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '1', 501, '010', '011', 'P', 'Y', 'N', 'setup', '{0:yyyy-MM-dd}', 'N')", Today.AddMonths(-1), Today.AddMonths(5))
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        ' frmTerminateParticipant.btnOK_Click
+        Dim participant = agent.GetParticipant("20000011")
+        participant.Member.TerminatedDate = Today : participant.Member.IsTerminated = True
+        participant.Member.HasVocDocument = True : participant.Member.HasValidCertification = False
+        participant.Certification.TerminationReasonCode = "M"
+        participant.Certification.CreateTerminationNotice = False
+        participant.Certification.TerminationDate = Today
+        participant.CompactData()
+        agent.SaveParticipant(participant)
+
+        Dim stored = agent.GetParticipant("20000011")
+        Assert.True(stored.Member.IsTerminated)
+        Assert.False(stored.Member.HasValidCertification)
+        Assert.Equal(Today, stored.Member.TerminatedDate)
+        Assert.Equal("M", agent.GetCertification(1).TerminationReasonCode)
+        Assert.Equal(Today, agent.GetCertification(1).TerminationDate)
+
+        ' frmParticipantFolder.ReinstateParticipant
+        Dim member = agent.GetMember("20000011")
+        Dim certification = agent.GetCertification(stored.Member.CertificationId)
+        certification.TerminationDate = DateTime.MinValue : certification.TerminationReasonCode = String.Empty
+        member.TerminatedDate = DateTime.MinValue : member.IsTerminated = False
+        member.HasValidCertification = True : member.HasVocDocument = False
+        stored.Member = member : stored.Certification = certification
+        stored.Certification.AgencyId = "010" : stored.Certification.ClinicId = "011"
+        agent.SaveParticipant(stored)
+
+        Dim reinstated = agent.GetParticipant("20000011")
+        Assert.False(reinstated.Member.IsTerminated)
+        Assert.True(reinstated.Member.HasValidCertification)
+        Assert.Equal(DateTime.MinValue, agent.GetCertification(1).TerminationDate)
+        Assert.Equal(String.Empty, agent.GetCertification(1).TerminationReasonCode.Trim())
+    End Sub
+End Class
