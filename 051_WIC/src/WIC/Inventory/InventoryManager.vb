@@ -1096,7 +1096,7 @@ Namespace WIC.Inventory
                 End If
             End Try
 
-            Return savedInventory
+            Return inventory
 
         End Function
 
