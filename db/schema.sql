@@ -124,23 +124,6 @@ CREATE TABLE NonWicWomanInfant (
     PRIMARY KEY (NONWICWOMANINFANTID, NonWicWomanId)
 );
 
--- V_NONWICWOMANINFANTLIST (a view in the product; a table here): Mapping/NonWicWomanInfantListItemMapping.vb
-CREATE TABLE V_NONWICWOMANINFANTLIST (
-    NonWicWomanId int NULL,
-    LastName varchar(25) NULL,
-    FirstName varchar(20) NULL,
-    MiddleInitial varchar(1) NULL,
-    Address varchar(50) NULL,
-    City varchar(30) NULL,
-    State varchar(2) NULL,
-    ZipCode varchar(9) NULL,
-    Telephone varchar(10) NULL,
-    InfantDOB datetime NULL,
-    InfantLastName varchar(25) NULL,
-    InfantFirstName varchar(20) NULL,
-    InfantMiddleInitial varchar(1) NULL
-);
-
 -- ======== 022_WICUtilities
 
 -- AGENCY: Mapping/AgencyMapping.vb
@@ -1108,18 +1091,6 @@ CREATE TABLE PeerCounselorReferral (
     PRIMARY KEY (StateWICID, ReferralDate)
 );
 
--- V_BFContactTopics (a view in the product; a table here): Mapping/Common.vb
-CREATE TABLE V_BFContactTopics (
-    BFCOUNSELORID int NULL,
-    BFCOUNSELORCONTACTID int NULL,
-    CounselorName varchar(50) NULL,
-    REFERRED varchar(1) NULL,
-    STATEWICID varchar(8) NULL,
-    CONTACTDATE datetime NULL,
-    CREATEDTTM datetime NULL,
-    ContactType varchar(10) NULL
-);
-
 -- V_BFCounselorContacts (a view in the product; a table here): Mapping/ContactTopicListItemMapping.vb
 CREATE TABLE V_BFCounselorContacts (
     STATEWICID varchar(8) NULL,
@@ -1586,33 +1557,6 @@ CREATE TABLE V_MASTER_CALENDAR (
     DAYDESCRIPTION varchar(50) NULL,
     AgencyName varchar(50) NULL,
     ClinicName varchar(50) NULL
-);
-
--- V_MissedAppointments (a view in the product; a table here): WIC/Calendar/Mapping/MissedappointmentsMapping.designer.vb
-CREATE TABLE V_MissedAppointments (
-    AppointmentId int NULL,
-    AppointmentDate datetime NULL,
-    StateWicID varchar(8) NULL,
-    HouseholdId varchar(8) NULL,
-    AppointmentTypeID int NULL,
-    AppointmentType varchar(50) NULL,
-    GroupTopic varchar(50) NULL,
-    MemberName varchar(25) NULL,
-    WicCategory varchar(1) NULL,
-    WicStatus varchar(20) NULL,
-    MailAddress varchar(50) NULL,
-    MailCity varchar(30) NULL,
-    Telephone1 varchar(10) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ClinicId varchar(3) NULL,
-    ClinicName varchar(50) NULL,
-    LANGUAGEPREFERENCE varchar(2) NULL,
-    FOLLOWUPDATE datetime NULL,
-    Followupcomments varchar(500) NULL,
-    FOLLOWUPCOMPLETED varchar(1) NULL,
-    MailState varchar(30) NULL,
-    MailZip varchar(30) NULL
 );
 
 -- V_NOSHOW_APPOINTMENTS (a view in the product; a table here): WIC/Calendar/Mapping/NoShowAppointmentListItemMapping.designer.vb
@@ -4667,29 +4611,6 @@ CREATE TABLE V_FOODINSTRUMENTPRINTS (
     FICount int NULL
 );
 
--- V_FOODINSTRUMENTS (a view in the product; a table here): Mapping/FoodInstrumentListItemMapping.vb
-CREATE TABLE V_FOODINSTRUMENTS (
-    FoodInstrumentSetId int NULL,
-    FOODINSTRUMENTID int NOT NULL,
-    STATEWICID varchar(8) NULL,
-    HouseholdId varchar(8) NULL,
-    SERIALNO varchar(8) NULL,
-    FIRSTUSEDATE datetime NULL,
-    LASTUSEDATE datetime NULL,
-    ISSUEDDATE datetime NULL,
-    FirstName varchar(30) NULL,
-    MiddleInitial varchar(1) NULL,
-    LastName varchar(1) NULL,
-    VoidedDate datetime NULL,
-    ReportedStolenDate datetime NULL,
-    ReportedLostDate datetime NULL,
-    PaidDate datetime NULL,
-    DELIVERYSYSTEMTYPE varchar(1) NULL,
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    PRIMARY KEY (FOODINSTRUMENTID)
-);
-
 -- V_FOODINSTRUMENTS_IN_BATCH (a view in the product; a table here): Mapping/FoodInstrumentBatchListItemMapping.vb
 CREATE TABLE V_FOODINSTRUMENTS_IN_BATCH (
     BatchIssueID int NULL,
@@ -4816,24 +4737,6 @@ CREATE TABLE V_ITEMS_PAID_WITHOUT_ISSUANCE (
     SerialNo varchar(8) NULL,
     PaidDate datetime NULL,
     PaidAmount int NULL
-);
-
--- V_OUTSTANDINGSETS (a view in the product; a table here): Mapping/FoodInstrumentSetListItemMapping.vb, Mapping/FoodInstrumetSetListItemMapping.vb
-CREATE TABLE V_OUTSTANDINGSETS (
-    FirstUseDate datetime NULL,
-    VoidedDate datetime NULL,
-    ReportedStolenDate datetime NULL,
-    ReportedLostDate datetime NULL,
-    LastUseDate datetime NULL,
-    IssuedDate varchar(16) NULL,
-    StateWICID varchar(8) NULL,
-    FoodInstrumentSetID int NULL,
-    MemberName varchar(60) NULL,
-    SerialNo varchar(10) NULL,
-    ParticipationDate varchar(8) NULL,
-    DeliverySystemType varchar(1) NULL,
-    PRINTEDFDTU datetime NULL,
-    PAIDDATE datetime NULL
 );
 
 -- V_SpeicalFormulaRxExpirationListItems (a view in the product; a table here): Mapping/SpecialFormulaRxExpirationListItemMapping.vb
@@ -5204,41 +5107,6 @@ CREATE TABLE V_BP_INVENTORY_DETAIL (
     UnitsLoaned int NULL
 );
 
--- V_BREASTFEEDING_INVENTORY (a view in the product; a table here): WIC/Inventory/Mapping/BFInventoryListItemMapping.vb
-CREATE TABLE V_BREASTFEEDING_INVENTORY (
-    ProductId int NULL,
-    PRODUCTNAME varchar(92) NULL,
-    SubClass varchar(20) NULL,
-    SUBCLASSUSE varchar(135) NULL,
-    SUBCLASSTYPE varchar(135) NULL,
-    INVENTORYITEMID int NULL,
-    INVENTORYID int NULL,
-    SERIALNBR varchar(20) NULL,
-    ISTRACKED bit NULL,
-    QUANTITY int NULL,
-    STATUS varchar(1) NULL,
-    INVENTORYLOCATIONID int NULL
-);
-
--- V_BREASTPUMPISSUANCE (a view in the product; a table here): WIC/Inventory/Mapping/InventoryIssuedListItemMapping.vb
-CREATE TABLE V_BREASTPUMPISSUANCE (
-    InventoryIssuedId int NOT NULL,
-    InventoryId int NOT NULL,
-    InventoryItemId int NOT NULL,
-    CUSTOMERID int NULL,
-    ProductId int NOT NULL,
-    IssuedDate datetime NULL,
-    Quantity int NULL,
-    PRODUCTNAME varchar(20) NULL,
-    Status varchar(1) NULL,
-    SerialNbr varchar(20) NULL,
-    ReturnedDate datetime NULL,
-    SubClass varchar(2) NULL,
-    COUNSELORNAME varchar(49) NULL,
-    ISTRACKED varchar(1) NULL,
-    PRIMARY KEY (InventoryIssuedId, InventoryId, InventoryItemId, ProductId)
-);
-
 -- V_BREASTPUMP_PENDING_RECEIPTS (a view in the product; a table here): WIC/Inventory/Mapping/BreastPumpPendingReceiptsListItemMapping.vb
 CREATE TABLE V_BREASTPUMP_PENDING_RECEIPTS (
     ManufacturerName varchar(30) NULL,
@@ -5253,34 +5121,6 @@ CREATE TABLE V_BREASTPUMP_PENDING_RECEIPTS (
     ORDERPACKAGINGQTY int NULL,
     LINEITEMQTYORDERED int NULL,
     LINEITEMQTYRECEIVED int NULL
-);
-
--- V_CONSIGNED_BREASTPUMPS (a view in the product; a table here): WIC/Inventory/Mapping/ConsignedBreastpumpItemMapping.vb
-CREATE TABLE V_CONSIGNED_BREASTPUMPS (
-    MANUFACTURERNAME varchar(30) NULL,
-    MANUFACTURERBRAND varchar(30) NULL,
-    MANUFACTURERBRANDTYPE varchar(30) NULL,
-    SUBCLASSUSE varchar(135) NULL,
-    SUBCLASSTYPE varchar(135) NULL,
-    LOCATIONID int NULL,
-    SERIALNUMBER varchar(20) NULL,
-    STATUS varchar(1) NULL,
-    STATUDDATE datetime NULL,
-    LOCATIONNAME varchar(80) NULL,
-    PRODUCTID int NULL,
-    DISPOSITION varchar(135) NULL,
-    INVENTORYITEMID int NULL,
-    INVENTORYID int NULL,
-    INVENTORYLOCATIONID int NULL,
-    ISTRACKED bit NULL,
-    CONSIGNEDDATE datetime NULL,
-    LOANEDLOCATION varchar(80) NULL
-);
-
--- V_INVENTORYLOCATION_CLINIC (a view in the product; a table here): WIC/Inventory/Mapping/InventoryLocationClinicItemMapping.vb
-CREATE TABLE V_INVENTORYLOCATION_CLINIC (
-    LOCATIONID int NULL,
-    DESCRIPTION varchar(56) NULL
 );
 
 -- V_INVENTORY_DETAIL (a view in the product; a table here): WIC/Inventory/Mapping/InventoryReportListItemMapping.vb
@@ -5357,15 +5197,6 @@ CREATE TABLE V_ORDERITEM_DETAILS (
     SubClassTypeDescription varchar(135) NULL
 );
 
--- V_ORDERREQUEST_DETAIL (a view in the product; a table here): WIC/Inventory/Mapping/OrderRequestListItemMapping.vb
-CREATE TABLE V_ORDERREQUEST_DETAIL (
-    ORDERREQUESTID int NULL,
-    EXTERNALVENDORID int NULL,
-    ORDERDATE datetime NULL,
-    EXTERNALVENDORNAME varchar(120) NULL,
-    STATUS varchar(2) NULL
-);
-
 -- V_PRODUCTS (a view in the product; a table here): WIC/Inventory/Mapping/ProductListItemMapping.vb
 CREATE TABLE V_PRODUCTS (
     ProductId int NOT NULL,
@@ -5383,19 +5214,6 @@ CREATE TABLE V_PRODUCTS (
     InventoryId int NOT NULL,
     ISTRACKED varchar(1) NULL,
     PRIMARY KEY (ProductId, InventoryId)
-);
-
--- V_PRODUCTS_CLINIC (a view in the product; a table here): WIC/Inventory/Mapping/ProductClinicListItemMapping.vb
-CREATE TABLE V_PRODUCTS_CLINIC (
-    ProductId int NOT NULL,
-    PRODUCTNAME varchar(20) NULL,
-    SubClass varchar(20) NULL,
-    SUBCLASSUSE varchar(135) NULL,
-    SUBCLASSTYPE varchar(135) NULL,
-    ManufacturerBrandTypeId int NULL,
-    IsTracked varchar(1) NULL,
-    InventoryLocationId int NULL,
-    PRIMARY KEY (ProductId)
 );
 
 -- ======== 055_WICParticipant
@@ -5549,51 +5367,6 @@ CREATE TABLE CERTSTAFFESIGN (
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (CERTIFICATIONID)
-);
-
--- CHILD: Mapping/Mappings.vb
-CREATE TABLE CHILD (
-    STATEWICID varchar(8) NOT NULL,
-    MOTHERSTATEWICID varchar(8) NULL,
-    EVERBREASTFED varchar(1) NULL,
-    CURRENTLYBREASTFED varchar(1) NULL,
-    AMOUNTBREASTFEEDING varchar(1) NULL,
-    BREASTFEEDINGBEGAN datetime NULL,
-    BREASTFEEDINGEND datetime NULL,
-    BFINFORMATIONDATE datetime NULL,
-    AGEINTROFORMULA varchar(1) NULL,
-    MULTIPLEBIRTH varchar(1) NULL,
-    WEIGHTPOUNDS int NULL,
-    WEIGHTOUNCES int NULL,
-    LENGTHINCHES int NULL,
-    LENGTHEIGHTHS int NULL,
-    PREMATUREBIRTH varchar(1) NULL,
-    WEEKSGESTATION int NULL,
-    DAYSGESTATION int NULL,
-    MOTHERDOB datetime NULL,
-    HEALTHFACILITYID varchar(255) NULL,
-    IMMUNIZATIONCONSENT varchar(1) NULL,
-    REGISTRYID varchar(15) NULL,
-    IMMUNIZATIONSTATUS varchar(1) NULL,
-    IMMUNIZATIONSTATUSUPDATEDATE datetime NULL,
-    REFUSEDVACCINATIONREASON varchar(1) NULL,
-    CREATEUSERID varchar(20) NULL,
-    CREATEDTTM datetime NULL,
-    MODIFYUSERID varchar(20) NULL,
-    MODIFYDTTM datetime NULL,
-    UPDATERECORD varchar(1) NULL,
-    IMMUNIZATIONSTATUSSOURCE varchar(1) NULL,
-    BFVERIFIEDDATE datetime NULL,
-    BFVERIFIEDUPDATEDATE datetime NULL,
-    SUPPFEEDBEGANDATE datetime NULL,
-    TVVIDEOVIEWING varchar(1) NULL,
-    HOUSEHOLDSMOKING varchar(1) NULL,
-    SOLIDSINTRODUCEDDATE datetime NULL,
-    BIRTHINFOUNKNOWN varchar(1) NULL,
-    DIABETESMELLITUS varchar(1) NULL,
-    HYPERTENSION varchar(1) NULL,
-    CURRENTLYBREASTFEDBEYONDONEYEAR varchar(1) NULL,
-    PRIMARY KEY (STATEWICID)
 );
 
 -- CHILDBFSTOPREASON: Mapping/Mappings.vb
@@ -7287,29 +7060,6 @@ CREATE TABLE V_INELIGIBILITYNOTICE (
     SERVICESITEID varchar(3) NULL
 );
 
--- V_MEMBERLIST (a view in the product; a table here): Mapping/MemberListItemMapping.vb
-CREATE TABLE V_MEMBERLIST (
-    AgencyId varchar(3) NULL,
-    ServiceSiteId varchar(3) NULL,
-    HouseHoldId varchar(8) NULL,
-    StateWicId varchar(8) NULL,
-    FirstName varchar(8) NULL,
-    MemberName varchar(8) NULL,
-    WICSTATUS varchar(1) NULL,
-    GENDER varchar(1) NULL,
-    DATEOFBIRTH datetime NULL,
-    ISSUANCEFREQUENCY varchar(1) NULL,
-    FOLLOWUPFREQUENCY varchar(1) NULL,
-    FOLLOWUPMETHOD varchar(1) NULL,
-    MailAddress varchar(50) NULL,
-    MailCity varchar(30) NULL,
-    MailState varchar(2) NULL,
-    MailZip varchar(9) NULL,
-    LASTNAME varchar(25) NULL,
-    ONPREMISESDTTM datetime NULL,
-    description varchar(20) NULL
-);
-
 -- V_MEMBER_ADDRESS_INFO (a view in the product; a table here): Mapping/MemberAddressInfoListItemMapping.vb
 CREATE TABLE V_MEMBER_ADDRESS_INFO (
     AGENCYID varchar(3) NULL,
@@ -7683,45 +7433,6 @@ CREATE TABLE V_UNSIGNED_CERTIFIED_PARTICIPANTS (
     RIGHTSESIGNID varchar(255) NULL,
     PARTICIPANTNAME varchar(255) NULL,
     CERTIFICATIONID varchar(255) NULL
-);
-
--- V_WAITINGLISTACTIVATIONNOTICELISTITEMS (a view in the product; a table here): Mapping/WaitingListActivationListItemMapping.vb
-CREATE TABLE V_WAITINGLISTACTIVATIONNOTICELISTITEMS (
-    STATEWICID varchar(8) NULL,
-    FIRSTNAME varchar(20) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    HOUSEHOLDADDRESS varchar(50) NULL,
-    LASTNAME varchar(25) NULL,
-    HOUSEHOLDCITY varchar(30) NULL,
-    HOUSEHOLDSTATE varchar(2) NULL,
-    NAME varchar(50) NULL,
-    HOUSEHOLDZIP varchar(9) NULL,
-    AGENCYADDRESS varchar(50) NULL,
-    AGENCYCITY varchar(30) NULL,
-    AGENCYTELEPHONE varchar(20) NULL,
-    AGENCYZIP varchar(9) NULL,
-    WAITLISTENDDATE datetime NULL,
-    ISACTIVATIONNOTICEQUEUED varchar(1) NULL,
-    HOUSEHOLDLANGUAGEPREFERENCE varchar(1) NULL
-);
-
--- V_WaitingListItems (a view in the product; a table here): Mapping/WaitingListItemMapping.vb
-CREATE TABLE V_WaitingListItems (
-    SERVICESITEID varchar(3) NULL,
-    AGENCYID varchar(3) NULL,
-    STATEWICID varchar(8) NULL,
-    PARTICIPANTNAME varchar(48) NULL,
-    WICSTATUS varchar(1) NULL,
-    APPTSCHEDULEDFLAG varchar(1) NULL,
-    TELEPHONE1 varchar(10) NULL,
-    CALLPLACED varchar(1) NULL,
-    LETTERSENT varchar(1) NULL,
-    PRIORITY varchar(1) NULL,
-    DATEOFBIRTH datetime NULL,
-    HASCOMPLETEDCERTIFICATIONATTEMPT varchar(1) NULL,
-    ISACTIVATIONNOTICEQUEUED varchar(1) NULL,
-    WAITINGLISTDATE datetime NULL,
-    APPLICATIONDATE datetime NULL
 );
 
 -- V_WAITINGLISTSUMMARY (a view in the product; a table here): Mapping/WaitingPriorityListItemMapping.vb
@@ -11015,40 +10726,6 @@ CREATE TABLE HouseholdLock (
     BatchIssueID int NULL
 );
 
--- ======== ParticipantFolder (011) Issue Benefits
--- V_MEMBERINFOS: 050 Mapping/MemberIssuanceMapping.vb (FoodInstrumentsManager.GetMemberIssuances, which 009
--- CheckProcess.GetMembersInfos calls when Issue Benefits opens, 009 frmChecksIssuance, and batch issuance). In the
--- product a view: one row per member (MEMBER) with what benefit issuance weighs: the member's current certification
--- (CERTCONTACT of MEMBER.CERTIFICATIONID: its dates, the reason the member was removed (CERTTERMREASON) and its
--- description (dictionary TERMREASON), its pregnancy, and the delivery date of its postpartum record), the
--- breastfeeding of an infant or child (CHILD), the household's homelessness (HOUSEHOLD), whether the latest blood
--- work was delayed (BLOODWORK) and whether proof of income is still pending at the latest income screening
--- (INCOMECONTACT). Made a table earlier in this file; replaced here by the view.
-CREATE VIEW V_MEMBERINFOS AS
-SELECT (SELECT b.DELAYEDBLOODWORK FROM BLOODWORK b WHERE b.STATEWICID = m.STATEWICID
-        ORDER BY b.RESULTDATE DESC LIMIT 1) AS DELAYEDBLOODWORK,
-       m.STATEWICID AS stateWICID, m.HOUSEHOLDID AS HouseholdId, m.FIRSTNAME AS FirstName, m.AGENCYID AS AGENCYID,
-       m.SERVICESITEID AS ClinicId, m.ISSUANCEFREQUENCY AS ISSUANCEFREQUENCY, m.LASTNAME AS LastName,
-       m.MIDDLEINITIAL AS MiddleInitial, m.WICSTATUS AS WicStatus, m.CERTIFICATIONDUEDATE AS CertificationDueDate,
-       m.VALIDCERTIFICATION AS ValidCertification, m.TERMINATED AS Terminated, m.HIGHRISK AS HighRisk,
-       m.WAITLISTBEGINDATE AS WaitListBeginDate, m.WAITLISTENDDATE AS WaitListEndDate, m.LASTCHECKLDTU AS LastCheckLDTU,
-       m.DATEOFBIRTH AS DateOfBirth, m.CATEGORICALINELIGIBILITYDATE AS CategoricalIneligibilityDate,
-       m.CERTIFICATIONID AS CertificationId, c.CERTSTARTDATE AS CertStartDate, c.CERTENDDATE AS CertEndDate,
-       c.CERTEFFECTIVEDATE AS CertEffectiveDate, c.CERTTERMREASON AS Reasonremoved,
-       ch.AMOUNTBREASTFEEDING AS AmountBreastFeeding, c.PREGNANCYID AS PregnancyId, tr.DESCRIPTION AS TermReason,
-       ch.CURRENTLYBREASTFED AS CurrentlyBreastfed, ch.BFVERIFIEDDATE AS BFVERIFIEDDATE,
-       m.IDENTIFICATIONPROOF AS IdentificationProof, m.RESIDENCYPROOF AS ResidencyProof, pp.ACTDELIVDATE AS ACTDELIVDATE,
-       h.HOMELESSVERIFIEDDATE AS HOMELESSVERIFIEDDATE, m.PENDINGPROOFBENEFITISSUED AS PendingProofBenefitIssued,
-       (SELECT ic.PENDINGPROOF FROM INCOMECONTACT ic WHERE ic.STATEWICID = m.STATEWICID
-        ORDER BY ic.SCREENDATE DESC LIMIT 1) AS PendingProof,
-       h.HOMELESS AS Homeless, m.FOODPACKAGEIIIVERIFIEDDATE AS FoodPackageIIIVerifiedDate, m.VOCDOCUMENT AS VOCDOCUMENT
-FROM MEMBER m
-LEFT JOIN CERTCONTACT c ON c.CERTIFICATIONID = m.CERTIFICATIONID
-LEFT JOIN CHILD ch ON ch.STATEWICID = m.STATEWICID
-LEFT JOIN POSTPARTUM pp ON pp.POSTPARTUMID = c.POSTPARTUMID
-LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
-LEFT JOIN REFERENCEDICTIONARY tr ON tr.CATEGORY = 'TERMREASON' AND tr.EXTERNALID = c.CERTTERMREASON;
-
 -- V_STAFFMEMBER: 022 Mapping/StaffMemberMapping.vb (SystemManager.GetClinicStaffMembers; the participant folder's
 -- demographics tab lists a clinic's staff to pick the member's staff member, 062 ctlDemographics). In the product a
 -- view: each user (USERPROFILE) who holds a role at a clinic's location (USERLOCATIONROLE, LOCATION), with the
@@ -11067,7 +10744,6 @@ JOIN USERPROFILE u ON u.USERID = r.USERID;
 -- whose mailing columns are named as the list item's properties); a woman with no infant gives one row with empty
 -- infant fields (as NonWicWomanInfantListItems.AddNewWomanAndInfants builds the list after a save). Made a table
 -- earlier in this file; dropped and replaced here by the view (the stand-in takes no DROP ... IF EXISTS).
-DROP TABLE V_NONWICWOMANINFANTLIST;
 CREATE VIEW V_NONWICWOMANINFANTLIST AS
 SELECT w.NonWicWomanId AS NonWicWomanId, w.LastName AS LastName, w.FirstName AS FirstName,
        w.MiddleInitial AS MiddleInitial, w.MailAddress AS Address, w.MailCity AS City, w.MailState AS State,
@@ -11086,7 +10762,6 @@ LEFT JOIN NonWicWomanInfant i ON i.NonWicWomanId = w.NonWicWomanId;
 -- GetInventoryConsignedForProductClinic, which turns it into the inventory location by INVENTORYLOCATION.LOCATIONID),
 -- so the column InventoryLocationId carries the LOCATIONID of the inventory location the stock is consigned to.
 -- Made a table earlier in this file; dropped and replaced here by the view.
-DROP TABLE V_PRODUCTS_CLINIC;
 CREATE VIEW V_PRODUCTS_CLINIC AS
 SELECT DISTINCT p.PRODUCTID AS ProductId,
        TRIM(COALESCE(m.NAME, '') || ' ' || COALESCE(b.DESCRIPTION, '') || ' ' || COALESCE(t.DESCRIPTION, '')) AS PRODUCTNAME,
@@ -11111,7 +10786,6 @@ LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.E
 -- NonWicWomanId (an outreach woman), and counselor mode keeps the rows with a counselor's name ("Last, First M" of
 -- BFCOUNSELOR: 25 + 2 + 20 + 1 + 1 = 49, empty when the customer is no counselor). Made a table earlier in this
 -- file; dropped and replaced here by the view.
-DROP TABLE V_BREASTPUMPISSUANCE;
 CREATE VIEW V_BREASTPUMPISSUANCE AS
 SELECT ii.INVENTORYISSUEDID AS InventoryIssuedId, ii.INVENTORYID AS InventoryId, ii.INVENTORYITEMID AS InventoryItemId,
        ii.CUSTOMERID AS CUSTOMERID, inv.PRODUCTID AS ProductId, ii.ISSUEDDATE AS IssuedDate, ii.QUANTITY AS Quantity,
@@ -11139,7 +10813,6 @@ LEFT JOIN BFCOUNSELOR bc ON bc.BFCOUNSELORID = cu.BFCOUNSELORID;
 -- (HOUSEHOLD), its clinic's follow-up method and frequency (SERVICESITE), its WIC category's description
 -- (WICSTATUS) and its name as the calendar shows it ("Last First M", as 043 CalendarManager's appointment query
 -- builds MemberName). Made a table earlier in this file; replaced here by the view.
-DROP TABLE V_MEMBERLIST;
 CREATE VIEW V_MEMBERLIST AS
 SELECT m.AGENCYID AS AgencyId, m.SERVICESITEID AS ServiceSiteId, m.HOUSEHOLDID AS HouseHoldId,
        m.STATEWICID AS StateWicId, m.FIRSTNAME AS FirstName,
@@ -11164,7 +10837,6 @@ LEFT JOIN WICSTATUS w ON w.WICSTATUS = m.WICSTATUS;
 -- window filters by, WicCategory its description), the household's mailing address, telephone and preferred
 -- language, the agency and clinic names, and the follow-up recorded on it. Made a table earlier in this file;
 -- replaced here by the view.
-DROP TABLE V_MissedAppointments;
 CREATE VIEW V_MissedAppointments AS
 SELECT a.APPOINTMENTID AS AppointmentId, a.APPOINTMENTDATE AS AppointmentDate, a.STATEWICID AS StateWicID,
        a.HOUSEHOLDID AS HouseholdId, a.APPOINTMENTTYPEID AS AppointmentTypeID, t.DESCRIPTION AS AppointmentType,
@@ -11204,7 +10876,6 @@ WHERE IFNULL(ce.ENROLLMENTKEPT, 'N') <> 'Y' AND cs.CLASSDATE < date('now', 'loca
 -- CHILD again, for F2 certify (a child member is saved and read back by ParticipantManager.SaveParticipant/GetChild):
 -- HEALTHFACILITYID holds the Int32 HealthFacilityId of 055 Mapping/Mappings.vb (NumericId), so int, not varchar;
 -- read back as text it could not be set on Child (MissingMethodException Child.HealthFacilityId).
-DROP TABLE CHILD;
 CREATE TABLE CHILD (
     STATEWICID varchar(8) NOT NULL,
     MOTHERSTATEWICID varchar(8) NULL,
@@ -11257,7 +10928,6 @@ CREATE TABLE CHILD (
 -- instrument set (FOODINSTRUMENTSET, FOODINSTRUMENT; a set without instruments gives one row with empty instrument
 -- fields), with the set's dates and the instrument's serial number, delivery type and void / stolen / lost / paid
 -- dates, and the member's name (MEMBER, "Last, First"). Made a table earlier in this file; dropped and replaced here.
-DROP TABLE V_OUTSTANDINGSETS;
 CREATE VIEW V_OUTSTANDINGSETS AS
 SELECT s.FIRSTUSEDATE AS FirstUseDate, f.VOIDEDDATE AS VoidedDate, f.REPORTEDSTOLENDATE AS ReportedStolenDate,
        f.REPORTEDLOSTDATE AS ReportedLostDate, s.LASTUSEDATE AS LastUseDate, s.ISSUEDDATE AS IssuedDate,
@@ -11275,7 +10945,6 @@ LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID;
 -- after it was paid: the rule of 050 FoodInstrumentsManager.UpdateLastCheckLDTU), else MEMBER.LASTCHECKLDTU. Offline
 -- nothing keeps MEMBER.LASTCHECKLDTU up to date when benefits are saved (in the product the server does, by
 -- UpdateLastCheckLDTUForList), so without this a member could be issued the next month straight away.
-DROP VIEW V_MEMBERINFOS;
 CREATE VIEW V_MEMBERINFOS AS
 SELECT (SELECT b.DELAYEDBLOODWORK FROM BLOODWORK b WHERE b.STATEWICID = m.STATEWICID
         ORDER BY b.RESULTDATE DESC LIMIT 1) AS DELAYEDBLOODWORK,
@@ -11312,31 +10981,11 @@ LEFT JOIN REFERENCEDICTIONARY tr ON tr.CATEGORY = 'TERMREASON' AND tr.EXTERNALID
 -- per item (INVENTORYITEM) of tracked inventory, quantity 1, with its serial number, status and inventory location, and
 -- one row per untracked inventory (and per tracked inventory with no item yet) with QUANTITYINSTOCK as its quantity;
 -- the product named as in V_PRODUCTS_CLINIC. Made a table earlier in this file; dropped and replaced here by the view.
-DROP TABLE V_BREASTFEEDING_INVENTORY;
-CREATE VIEW V_BREASTFEEDING_INVENTORY AS
-SELECT p.PRODUCTID AS ProductId,
-       TRIM(COALESCE(m.NAME, '') || ' ' || COALESCE(b.DESCRIPTION, '') || ' ' || COALESCE(t.DESCRIPTION, '')) AS PRODUCTNAME,
-       p.SUBCLASS AS SubClass, COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SUBCLASSUSE,
-       COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SUBCLASSTYPE,
-       COALESCE(it.INVENTORYITEMID, 0) AS INVENTORYITEMID, inv.INVENTORYID AS INVENTORYID, it.SERIALNBR AS SERIALNBR,
-       inv.ISTRACKED AS ISTRACKED,
-       CASE WHEN it.INVENTORYITEMID IS NULL THEN COALESCE(inv.QUANTITYINSTOCK, 0) ELSE 1 END AS QUANTITY,
-       it.STATUS AS STATUS, COALESCE(it.INVENTORYLOCATIONID, 0) AS INVENTORYLOCATIONID
-FROM INVENTORY inv
-JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
-LEFT JOIN INVENTORYITEM it ON it.INVENTORYID = inv.INVENTORYID AND inv.ISTRACKED = 'Y'
-LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
-LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
-LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
-LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
-LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
-
 -- V_INVENTORYLOCATION_CLINIC: 051 WIC/Inventory/Mapping/InventoryLocationClinicItemMapping.vb
 -- (InventoryManager.GetInventoryLocationClinicItems; frmManageConsignedBreastpumps fills its clinic list from it and
 -- passes the chosen LocationId to GetConsignedBreastpumpItems). In the product a view: the inventory locations that are
 -- clinics (INVENTORYLOCATION.LOCATIONISCLINIC = 'Y'), by the clinic's LOCATIONID as V_PRODUCTS_CLINIC keys them, with
 -- the location's name. Made a table earlier in this file; dropped and replaced here by the view.
-DROP TABLE V_INVENTORYLOCATION_CLINIC;
 CREATE VIEW V_INVENTORYLOCATION_CLINIC AS
 SELECT il.LOCATIONID AS LOCATIONID, il.NAME AS DESCRIPTION
 FROM INVENTORYLOCATION il
@@ -11350,35 +10999,11 @@ WHERE il.LOCATIONISCLINIC = 'Y';
 -- manufacturer, brand, type and subclass descriptions, the location's LOCATIONID and name, the item's status, its
 -- description as a disposition (REFERENCEDICTIONARY INVITEMSTATUS), its status date, loaned-to location and the date it
 -- was last consigned there (INVENTORYITEMHISTORY, status C). Made a table earlier in this file; dropped and replaced.
-DROP TABLE V_CONSIGNED_BREASTPUMPS;
-CREATE VIEW V_CONSIGNED_BREASTPUMPS AS
-SELECT m.NAME AS MANUFACTURERNAME, b.DESCRIPTION AS MANUFACTURERBRAND, t.DESCRIPTION AS MANUFACTURERBRANDTYPE,
-       COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SUBCLASSUSE, COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SUBCLASSTYPE,
-       il.LOCATIONID AS LOCATIONID, it.SERIALNBR AS SERIALNUMBER, it.STATUS AS STATUS, it.STATUSDATE AS STATUDDATE,
-       il.NAME AS LOCATIONNAME, p.PRODUCTID AS PRODUCTID, COALESCE(ds.DESCRIPTION, it.STATUS) AS DISPOSITION,
-       it.INVENTORYITEMID AS INVENTORYITEMID, it.INVENTORYID AS INVENTORYID, it.INVENTORYLOCATIONID AS INVENTORYLOCATIONID,
-       inv.ISTRACKED AS ISTRACKED,
-       (SELECT MAX(h.STATUSDATE) FROM INVENTORYITEMHISTORY h
-         WHERE h.INVENTORYITEMID = it.INVENTORYITEMID AND h.STATUS = 'C') AS CONSIGNEDDATE,
-       it.LOANEDLOCATION AS LOANEDLOCATION,
-       TRIM(COALESCE(m.NAME, '') || ' ' || COALESCE(b.DESCRIPTION, '') || ' ' || COALESCE(t.DESCRIPTION, '')) AS PRODUCTDESCRIPTION
-FROM INVENTORYITEM it
-JOIN INVENTORY inv ON inv.INVENTORYID = it.INVENTORYID
-JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = it.INVENTORYLOCATIONID
-LEFT JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
-LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
-LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
-LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
-LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
-LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE
-LEFT JOIN REFERENCEDICTIONARY ds ON ds.CATEGORY = 'INVITEMSTATUS' AND ds.EXTERNALID = it.STATUS;
-
 -- V_BFContactTopics: 042 Mapping/Common.vb BFCounselorContactListItemMapping (BreastFeedingManager
 -- .GetBFCounselorContactHistory by STATEWICID, and SaveBFCounselorContact reads the saved contact back through it by
 -- BFCOUNSELORCONTACTID; 028 frmContactHistory shows "date counselor" per contact). In the product a view: each
 -- counselor contact (BFCOUNSELORCONTACT) with its counselor's name ("Last, First M" of BFCOUNSELOR, as
 -- V_BREASTPUMPISSUANCE names counselors). Made a table earlier in this file; dropped and replaced here by the view.
-DROP TABLE V_BFContactTopics;
 CREATE VIEW V_BFContactTopics AS
 SELECT c.BFCOUNSELORID AS BFCOUNSELORID, c.BFCOUNSELORCONTACTID AS BFCOUNSELORCONTACTID,
        RTRIM(COALESCE(bc.LASTNAME, '') || ', ' || COALESCE(bc.FIRSTNAME, '') || ' ' || COALESCE(bc.MIDDLEINITIAL, '')) AS CounselorName,
@@ -11389,52 +11014,10 @@ LEFT JOIN BFCOUNSELOR bc ON bc.BFCOUNSELORID = c.BFCOUNSELORID;
 
 -- The two views just above are replaced here: their mappings (BFInventoryListItemMapping, ConsignedBreastpumpItemMapping)
 -- read ISTRACKED as a bit (DataType.Bit), so INVENTORY.ISTRACKED 'Y'/'N' is given as 1/0.
-DROP VIEW V_BREASTFEEDING_INVENTORY;
-CREATE VIEW V_BREASTFEEDING_INVENTORY AS
-SELECT p.PRODUCTID AS ProductId,
-       TRIM(COALESCE(m.NAME, '') || ' ' || COALESCE(b.DESCRIPTION, '') || ' ' || COALESCE(t.DESCRIPTION, '')) AS PRODUCTNAME,
-       p.SUBCLASS AS SubClass, COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SUBCLASSUSE,
-       COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SUBCLASSTYPE,
-       COALESCE(it.INVENTORYITEMID, 0) AS INVENTORYITEMID, inv.INVENTORYID AS INVENTORYID, it.SERIALNBR AS SERIALNBR,
-       CASE WHEN inv.ISTRACKED = 'Y' THEN 1 ELSE 0 END AS ISTRACKED,
-       CASE WHEN it.INVENTORYITEMID IS NULL THEN COALESCE(inv.QUANTITYINSTOCK, 0) ELSE 1 END AS QUANTITY,
-       it.STATUS AS STATUS, COALESCE(it.INVENTORYLOCATIONID, 0) AS INVENTORYLOCATIONID
-FROM INVENTORY inv
-JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
-LEFT JOIN INVENTORYITEM it ON it.INVENTORYID = inv.INVENTORYID AND inv.ISTRACKED = 'Y'
-LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
-LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
-LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
-LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
-LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
-DROP VIEW V_CONSIGNED_BREASTPUMPS;
-CREATE VIEW V_CONSIGNED_BREASTPUMPS AS
-SELECT m.NAME AS MANUFACTURERNAME, b.DESCRIPTION AS MANUFACTURERBRAND, t.DESCRIPTION AS MANUFACTURERBRANDTYPE,
-       COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SUBCLASSUSE, COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SUBCLASSTYPE,
-       il.LOCATIONID AS LOCATIONID, it.SERIALNBR AS SERIALNUMBER, it.STATUS AS STATUS, it.STATUSDATE AS STATUDDATE,
-       il.NAME AS LOCATIONNAME, p.PRODUCTID AS PRODUCTID, COALESCE(ds.DESCRIPTION, it.STATUS) AS DISPOSITION,
-       it.INVENTORYITEMID AS INVENTORYITEMID, it.INVENTORYID AS INVENTORYID, it.INVENTORYLOCATIONID AS INVENTORYLOCATIONID,
-       CASE WHEN inv.ISTRACKED = 'Y' THEN 1 ELSE 0 END AS ISTRACKED,
-       (SELECT MAX(h.STATUSDATE) FROM INVENTORYITEMHISTORY h
-         WHERE h.INVENTORYITEMID = it.INVENTORYITEMID AND h.STATUS = 'C') AS CONSIGNEDDATE,
-       it.LOANEDLOCATION AS LOANEDLOCATION,
-       TRIM(COALESCE(m.NAME, '') || ' ' || COALESCE(b.DESCRIPTION, '') || ' ' || COALESCE(t.DESCRIPTION, '')) AS PRODUCTDESCRIPTION
-FROM INVENTORYITEM it
-JOIN INVENTORY inv ON inv.INVENTORYID = it.INVENTORYID
-JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = it.INVENTORYLOCATIONID
-LEFT JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
-LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
-LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
-LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
-LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
-LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE
-LEFT JOIN REFERENCEDICTIONARY ds ON ds.CATEGORY = 'INVITEMSTATUS' AND ds.EXTERNALID = it.STATUS;
-
 -- V_ORDERREQUEST_DETAIL: 051 WIC/Inventory/Mapping/OrderRequestListItemMapping.vb (InventoryManager.GetOrderRequests by
 -- order date range, supplier and a status other than cancelled "03"; 025 frmManageOrders lists the orders by it). In the
 -- product a view: each order (ORDERREQUEST) with its supplier's name (EXTERNALVENDOR). Made a table earlier in this file;
 -- dropped and replaced here by the view.
-DROP TABLE V_ORDERREQUEST_DETAIL;
 CREATE VIEW V_ORDERREQUEST_DETAIL AS
 SELECT o.ORDERREQUESTID AS ORDERREQUESTID, o.EXTERNALVENDORID AS EXTERNALVENDORID, o.ORDERDATE AS ORDERDATE,
        v.NAME AS EXTERNALVENDORNAME, o.STATUS AS STATUS
@@ -11444,7 +11027,6 @@ LEFT JOIN EXTERNALVENDOR v ON v.EXTERNALVENDORID = o.EXTERNALVENDORID;
 -- P6 waiting list (062 frmWaitingListManager; 055 ParticipantManager.GetWaitingListItems / GetWaitingListActivationListItems):
 -- the two views the product has, replacing their stand-in tables. An entry is on the list while its REASONREMOVED is
 -- empty (SaveWaitingList with a reason keeps the row, marked); activating deletes the row (DeleteWaitingList).
-DROP TABLE V_WaitingListItems;
 CREATE VIEW V_WaitingListItems AS
 SELECT m.SERVICESITEID, m.AGENCYID, wl.STATEWICID,
        RTRIM(COALESCE(m.LASTNAME, '') || ', ' || COALESCE(m.FIRSTNAME, '') || ' ' || COALESCE(m.MIDDLEINITIAL, '')) AS PARTICIPANTNAME,
@@ -11462,7 +11044,6 @@ WHERE wl.REASONREMOVED IS NULL OR wl.REASONREMOVED = '';
 
 -- Activation notices: members taken off the waiting list by activation (DeleteWaitingList sets WAITLISTENDDATE and
 -- the queued flag REINSTATENOTICEQUEUED), with the household's and the member's agency's mailing details.
-DROP TABLE V_WAITINGLISTACTIVATIONNOTICELISTITEMS;
 CREATE VIEW V_WAITINGLISTACTIVATIONNOTICELISTITEMS AS
 SELECT m.STATEWICID, m.FIRSTNAME, m.MIDDLEINITIAL, COALESCE(h.MAILADDRESS, h.ADDRESS) AS HOUSEHOLDADDRESS, m.LASTNAME,
        h.MAILCITY AS HOUSEHOLDCITY, COALESCE(h.MAILSTATE, h.STATECD) AS HOUSEHOLDSTATE, ag.NAME,
@@ -11474,43 +11055,50 @@ LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
 LEFT JOIN AGENCY ag ON ag.AGENCYID = m.AGENCYID
 WHERE m.WAITLISTENDDATE IS NOT NULL;
 
--- YESNOBIT: the stand-in's own lookup (no table of the product). SQL Server views can give a 'Y'/'N' column as a bit
--- (CAST); here a column's type comes only from a table column it is read from, so views whose mapping reads a bit
--- (DataType.Bit into a Boolean property) take it from this table's FLAG by the 'Y'/'N' code. Rows in referencedata.sql.
-CREATE TABLE YESNOBIT (
-    CODE varchar(1) NOT NULL,
-    FLAG bit NOT NULL,
-    PRIMARY KEY (CODE)
-);
--- V_BREASTFEEDING_INVENTORY and V_CONSIGNED_BREASTPUMPS (above) replaced once more: ISTRACKED is YESNOBIT.FLAG for
--- INVENTORY.ISTRACKED, so it reaches the reader as a bit.
-DROP VIEW V_BREASTFEEDING_INVENTORY;
+-- ======== ParticipantFolder correcting issued benefits (F6: 009 frmIdentifyChecks / frmConfirmChecks)
+-- V_FOODINSTRUMENTS: 050 Mapping/FoodInstrumentListItemMapping.vb (FoodInstrumentsManager.GetFisByLastUseDate, which
+-- 009 frmIdentifyChecks lists a household's benefits from to void or mark lost/stolen, and frmConfirmChecks reads
+-- again per member). In the product a view: one row per food instrument (FOODINSTRUMENT) with its set's dates,
+-- issuing agency and clinic (FOODINSTRUMENTSET), the member's household and name (MEMBER), and the instrument's
+-- serial number, delivery type and void / stolen / lost / paid dates.
+CREATE VIEW V_FOODINSTRUMENTS AS
+SELECT s.FOODINSTRUMENTSETID AS FoodInstrumentSetId, f.FOODINSTRUMENTID AS FOODINSTRUMENTID, s.STATEWICID AS STATEWICID,
+       m.HOUSEHOLDID AS HouseholdId, f.SERIALNO AS SERIALNO, s.FIRSTUSEDATE AS FIRSTUSEDATE, s.LASTUSEDATE AS LASTUSEDATE,
+       s.ISSUEDDATE AS ISSUEDDATE, m.FIRSTNAME AS FirstName, m.MIDDLEINITIAL AS MiddleInitial, m.LASTNAME AS LastName,
+       f.VOIDEDDATE AS VoidedDate, f.REPORTEDSTOLENDATE AS ReportedStolenDate, f.REPORTEDLOSTDATE AS ReportedLostDate,
+       f.PAIDDATE AS PaidDate, f.DELIVERYSYSTEMTYPE AS DELIVERYSYSTEMTYPE, s.AGENCYID AS AGENCYID,
+       s.SERVICESITEID AS SERVICESITEID
+FROM FOODINSTRUMENT f
+JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
+LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID;
+
+-- V_BREASTFEEDING_INVENTORY and V_CONSIGNED_BREASTPUMPS (above) replaced once more: their mappings read ISTRACKED as a
+-- bit (DataType.Bit), so the view gives it as CAST(... AS bit) from INVENTORY.ISTRACKED 'Y'/'N', as SQL Server does
+-- (the stand-in types such a column as bit).
 CREATE VIEW V_BREASTFEEDING_INVENTORY AS
 SELECT p.PRODUCTID AS ProductId,
        TRIM(COALESCE(m.NAME, '') || ' ' || COALESCE(b.DESCRIPTION, '') || ' ' || COALESCE(t.DESCRIPTION, '')) AS PRODUCTNAME,
        p.SUBCLASS AS SubClass, COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SUBCLASSUSE,
        COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SUBCLASSTYPE,
        COALESCE(it.INVENTORYITEMID, 0) AS INVENTORYITEMID, inv.INVENTORYID AS INVENTORYID, it.SERIALNBR AS SERIALNBR,
-       yn.FLAG AS ISTRACKED,
+       CAST(CASE WHEN inv.ISTRACKED = 'Y' THEN 1 ELSE 0 END AS bit) AS ISTRACKED,
        CASE WHEN it.INVENTORYITEMID IS NULL THEN COALESCE(inv.QUANTITYINSTOCK, 0) ELSE 1 END AS QUANTITY,
        it.STATUS AS STATUS, COALESCE(it.INVENTORYLOCATIONID, 0) AS INVENTORYLOCATIONID
 FROM INVENTORY inv
 JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
-LEFT JOIN YESNOBIT yn ON yn.CODE = inv.ISTRACKED
 LEFT JOIN INVENTORYITEM it ON it.INVENTORYID = inv.INVENTORYID AND inv.ISTRACKED = 'Y'
 LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
 LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
 LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
 LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
 LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
-DROP VIEW V_CONSIGNED_BREASTPUMPS;
 CREATE VIEW V_CONSIGNED_BREASTPUMPS AS
 SELECT m.NAME AS MANUFACTURERNAME, b.DESCRIPTION AS MANUFACTURERBRAND, t.DESCRIPTION AS MANUFACTURERBRANDTYPE,
        COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SUBCLASSUSE, COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SUBCLASSTYPE,
        il.LOCATIONID AS LOCATIONID, it.SERIALNBR AS SERIALNUMBER, it.STATUS AS STATUS, it.STATUSDATE AS STATUDDATE,
        il.NAME AS LOCATIONNAME, p.PRODUCTID AS PRODUCTID, COALESCE(ds.DESCRIPTION, it.STATUS) AS DISPOSITION,
        it.INVENTORYITEMID AS INVENTORYITEMID, it.INVENTORYID AS INVENTORYID, it.INVENTORYLOCATIONID AS INVENTORYLOCATIONID,
-       yn.FLAG AS ISTRACKED,
+       CAST(CASE WHEN inv.ISTRACKED = 'Y' THEN 1 ELSE 0 END AS bit) AS ISTRACKED,
        (SELECT MAX(h.STATUSDATE) FROM INVENTORYITEMHISTORY h
          WHERE h.INVENTORYITEMID = it.INVENTORYITEMID AND h.STATUS = 'C') AS CONSIGNEDDATE,
        it.LOANEDLOCATION AS LOANEDLOCATION,
@@ -11518,7 +11106,6 @@ SELECT m.NAME AS MANUFACTURERNAME, b.DESCRIPTION AS MANUFACTURERBRAND, t.DESCRIP
 FROM INVENTORYITEM it
 JOIN INVENTORY inv ON inv.INVENTORYID = it.INVENTORYID
 JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = it.INVENTORYLOCATIONID
-LEFT JOIN YESNOBIT yn ON yn.CODE = inv.ISTRACKED
 LEFT JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
 LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
 LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID

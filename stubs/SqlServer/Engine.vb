@@ -3,7 +3,9 @@
 ' (DECLARE, SET, SELECT @v = ...), runs IF/ELSE and BEGIN...END, calls procedures from db/procedures/<name>.sql
 ' (EXEC), keeps the transaction (BEGIN TRAN, COMMIT, ROLLBACK), runs ALTER INDEX ... REBUILD as REINDEX and hands
 ' every other statement, rewritten, to SQLite, writing rows and counts as TDS tokens. #temp tables are SQLite TEMP
-' tables of the session's connection, dropped when a pooled connection is reset.
+' tables of the session's connection, dropped when a pooled connection is reset; a table variable (DECLARE @t TABLE)
+' is a TEMP table "@t" too, dropped at the end of the batch (or procedure) that declared it. A result column written
+' CAST(x AS bit) / CONVERT(bit, x), in the statement or in a view it reads, is given as a bit, as SQL Server does.
 
 Friend Class Variable
     ''' <summary>The declared T-SQL type in lower case; "" where none was declared.</summary>
@@ -40,6 +42,8 @@ Friend Class Engine
     Private textColumns As HashSet(Of String)
     Private dateColumns As HashSet(Of String)
     Private current As New Scope
+    ''' <summary>Each view's columns written CAST(... AS bit); read from sqlite_master when first needed.</summary>
+    Private viewBits As Dictionary(Of String, HashSet(Of String))
 
     Public Sub New(ByVal conn As SqliteConnection, ByVal dbName As String)
         Me.Conn = conn
@@ -91,6 +95,11 @@ Friend Class Engine
         Return v.TypeName.Contains("date") OrElse (v.TypeName = "" AndAlso TypeOf v.Value Is Date)
     End Function
 
+    Public Function IsTableVar(ByVal name As String) As Boolean Implements IRewriteContext.IsTableVar
+        Dim v As Variable = Nothing
+        Return current.Vars.TryGetValue(name, v) AndAlso v.TypeName = "table"
+    End Function
+
     Public Function IsTextVar(ByVal name As String) As Boolean Implements IRewriteContext.IsTextVar
         Dim v As Variable = Nothing
         If Not current.Vars.TryGetValue(name, v) Then Return False
@@ -115,6 +124,15 @@ Friend Class Engine
             End While
         Finally
             current = saved
+            ' the batch's table variables go with it
+            For Each kv In sc.Vars.Where(Function(x) x.Value.TypeName = "table").ToList()
+                sc.Vars.Remove(kv.Key)
+                Try
+                    RunSql("DROP TABLE IF EXISTS temp.""" & kv.Key.ToLowerInvariant().Replace("""", """""") & """")
+                Catch
+                End Try
+                textColumns = Nothing
+            Next
         End Try
         Return sc.ReturnStatus
     End Function
@@ -202,7 +220,22 @@ Friend Class Engine
             Dim eq As Integer = item.FindIndex(Function(t) t.Kind = TK.Op AndAlso t.Text = "=")
             Dim typeToks = item.Skip(f + 1).Take(If(eq < 0, item.Count, eq) - f - 1).ToList()
             Dim typ As String = TSql.Join(typeToks).Trim().ToLowerInvariant()
-            If typ.StartsWith("table") OrElse typ.StartsWith("cursor") Then Throw New SqlError(40000, "The SQL Server stand-in does not run table variables or cursors.")
+            If typ.StartsWith("table") Then
+                ' DECLARE @t TABLE (columns): CREATE TEMP TABLE "@t" (columns), made anew; the rewriter reads @t
+                ' in INSERT INTO @t, FROM @t, JOIN @t as that table while the variable is declared.
+                Dim name As String = item(f).Text
+                RunSql("DROP TABLE IF EXISTS temp.""" & name.ToLowerInvariant().Replace("""", """""") & """")
+                sc.Vars(name) = New Variable With {.TypeName = "table"}
+                Dim create As List(Of Tok) = TSql.Tokenize("CREATE TABLE ")
+                create.Add(item(f))
+                create.AddRange(typeToks.SkipWhile(Function(t) Not t.Isw("TABLE")).Skip(1))
+                Dim cols As List(Of ColInfo) = Nothing
+                Dim affected As Integer
+                Fetch(create, sc, cols, affected)
+                textColumns = Nothing
+                Continue For
+            End If
+            If typ.StartsWith("cursor") Then Throw New SqlError(40000, "The SQL Server stand-in does not run cursors.")
             If typ.StartsWith("as ") Then typ = typ.Substring(3).Trim()
             sc.Vars(item(f).Text) = New Variable With {.TypeName = typ}
             If eq >= 0 Then Assign(sc, item(f).Text, Scalar(item.Skip(eq + 1).ToList(), sc))
@@ -292,7 +325,7 @@ Friend Class Engine
         If Program.Trace Then Program.Log("   sqlite: " & sql.Trim())
         Dim cmd As New SqliteCommand(sql, Conn)
         cmd.CommandTimeout = 10
-        For Each name In toks.Where(Function(t) t.Kind = TK.Var).Select(Function(t) t.Text.ToLowerInvariant()).Distinct()
+        For Each name In toks.Where(Function(t) t.Kind = TK.Var AndAlso Not IsTableVar(t.Text)).Select(Function(t) t.Text.ToLowerInvariant()).Distinct()
             cmd.Parameters.Add(New SqliteParameter(name, ToSqlite(GetVar(sc, name).Value)))
         Next
         Return cmd
@@ -303,6 +336,7 @@ Friend Class Engine
         Dim rows As New List(Of Object())
         Dim sql As String = TSql.Rewrite(toks, Me)
         If sql.TrimStart().StartsWith("CREATE", StringComparison.OrdinalIgnoreCase) Then textColumns = Nothing   ' SELECT ... INTO
+        If TSql.FirstWord(toks) = "CREATE" OrElse TSql.FirstWord(toks) = "DROP" OrElse TSql.FirstWord(toks) = "ALTER" Then viewBits = Nothing
         Using cmd = MakeCommand(sql, toks, sc)
             Using r = Sqlite(Function() cmd.ExecuteReader())
                 Dim n As Integer = r.FieldCount
@@ -329,14 +363,37 @@ Friend Class Engine
                     Next
                     rows.Add(vals)
                 End While
+                Dim bits As HashSet(Of String) = BitColumns(TSql.Tokenize(sql))
                 cols = New List(Of ColInfo)
                 For k = 0 To n - 1
                     Dim kk As Integer = k
+                    If String.IsNullOrEmpty(decls(k)) AndAlso names(k) <> "" AndAlso bits.Contains(names(k)) Then decls(k) = "bit"
                     cols.Add(ColInfo.ForColumn(names(k), decls(k), rows.Select(Function(x) x(kk))))
                 Next
             End Using
         End Using
         Return rows
+    End Function
+
+    ''' <summary>The names of the columns a query's own select list, or a view it reads, writes CAST(... AS bit).</summary>
+    Private Function BitColumns(ByVal L As List(Of Tok)) As HashSet(Of String)
+        Dim r As HashSet(Of String) = TSql.BitColumns(L)
+        If viewBits Is Nothing Then
+            viewBits = New Dictionary(Of String, HashSet(Of String))(StringComparer.OrdinalIgnoreCase)
+            Using cmd As New SqliteCommand("SELECT name, sql FROM sqlite_master WHERE type = 'view'", Conn)
+                Using rd = cmd.ExecuteReader()
+                    While rd.Read()
+                        Dim b = TSql.BitColumns(TSql.Tokenize(rd.GetString(1)))
+                        If b.Count > 0 Then viewBits(rd.GetString(0)) = b
+                    End While
+                End Using
+            End Using
+        End If
+        For Each t In L.Where(Function(x) x.IsName)
+            Dim b As HashSet(Of String) = Nothing
+            If viewBits.TryGetValue(t.Name, b) Then r.UnionWith(b)
+        Next
+        Return r
     End Function
 
     Private Shared Function SafeValue(ByVal r As SqliteDataReader, ByVal k As Integer) As Object

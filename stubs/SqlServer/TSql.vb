@@ -3,8 +3,9 @@
 ' does not take: owner prefixes (dbo.), [names], TOP n, ISNULL, LEFT/RIGHT, CONVERT and CAST, the date-part
 ' argument of DATEADD/DATEDIFF/DATEPART, + on strings, a datetime + a text (a date addition, not a concatenation),
 ' SCOPE_IDENTITY/@@IDENTITY, table hints, INSERT without INTO, #temp tables (SQLite TEMP tables of the session,
-' SELECT ... INTO #t made CREATE TEMP TABLE "#t" AS SELECT ...), and, in CREATE TABLE, an IDENTITY column (made the
-' table's rowid, so SQLite numbers the rows).
+' SELECT ... INTO #t made CREATE TEMP TABLE "#t" AS SELECT ...), table variables (DECLARE @t TABLE (...): a TEMP table
+' "@t" of the session, as a #temp table), and, in CREATE TABLE, an IDENTITY column (made the table's rowid, so SQLite
+' numbers the rows). BitColumns names the result columns a query gives as CAST(... AS bit) / CONVERT(bit, ...).
 
 Friend Enum TK
     Space
@@ -64,6 +65,8 @@ Friend Interface IRewriteContext
     Function IsTextVar(ByVal name As String) As Boolean
     Function IsDateColumn(ByVal name As String) As Boolean
     Function IsDateVar(ByVal name As String) As Boolean
+    ''' <summary>True for a table variable (DECLARE @t TABLE) of the batch.</summary>
+    Function IsTableVar(ByVal name As String) As Boolean
     ReadOnly Property TranCount As Integer
 End Interface
 
@@ -287,7 +290,8 @@ Friend Module TSql
 
     ''' <summary>
     ''' Splits a batch into statements: at semicolons and GO, and where a word that starts a statement stands
-    ''' outside parentheses and CASE (SELECT after INSERT ... VALUES (...), SET after UPDATE ... SET, and so on).
+    ''' outside parentheses and CASE (SELECT after INSERT ... VALUES (...) or INSERT ... SELECT ..., SET after
+    ''' UPDATE ... SET, and so on).
     ''' </summary>
     Public Function SplitStatements(ByVal toks As List(Of Tok)) As List(Of List(Of Tok))
         Dim result As New List(Of List(Of Tok))
@@ -325,7 +329,8 @@ Friend Module TSql
                     flush()
                     Continue For
                 End If
-                If u = "VALUES" Then hasValues = True
+                ' an INSERT has its rows once VALUES or its SELECT is read: a later SELECT starts a statement
+                If u = "VALUES" OrElse (u = "SELECT" AndAlso curKw = "INSERT") Then hasValues = True
                 If u = "SET" Then hasSet = True
                 If curKw = "" Then curKw = u
                 ' CREATE TABLE (#t) ends where the next statement starts, as other statements do
@@ -432,6 +437,13 @@ Friend Module TSql
                 Case TK.Str
                     L(i) = New Tok(TK.Str, NormalizeDateLiteral(t.Text))
                 Case TK.Var
+                    If ctx.IsTableVar(t.Text) Then
+                        ' a table variable: the session's TEMP table "@t" (made by DECLARE @t TABLE, see Engine)
+                        L(i) = New Tok(TK.Quoted, """" & t.Text.ToLowerInvariant() & """")
+                        If isCreateTable AndAlso pv >= 0 AndAlso L(pv).Isw("TABLE") AndAlso PrevSig(L, pv) >= 0 AndAlso L(PrevSig(L, pv)).Isw("CREATE") Then L.Insert(pv, W("TEMP "))
+                        i += 1
+                        Continue While
+                    End If
                     L(i) = New Tok(TK.Var, t.Text.ToLowerInvariant())
                 Case TK.SysVar
                     Select Case t.Text.ToUpperInvariant()
@@ -573,6 +585,28 @@ Friend Module TSql
         DatePlus(L, ctx)
         Concatenation(L, ctx)
         Return Join(L)
+    End Function
+
+    ''' <summary>
+    ''' The names of the result columns written CAST(x AS bit) or CONVERT(bit, x) (rewritten: tsql_convert('bit', ...))
+    ''' and named by an alias, in a statement or a view's definition: SQL Server gives such a column as a bit, while
+    ''' SQLite knows a column's type only when it is read straight from a table column.
+    ''' </summary>
+    Public Function BitColumns(ByVal L As List(Of Tok)) As HashSet(Of String)
+        Dim r As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+        Dim notAlias As String() = {"FROM", "END", "ORDER", "GROUP", "UNION", "LIMIT", "EXCEPT", "INTERSECT", "COLLATE", "ESCAPE"}
+        For k = 0 To L.Count - 1
+            If Not L(k).Isw("TSQL_CONVERT") Then Continue For
+            Dim open As Integer = NextSig(L, k)
+            If open >= L.Count OrElse L(open).Kind <> TK.LParen Then Continue For
+            Dim typ As Integer = NextSig(L, open)
+            If typ >= L.Count OrElse L(typ).Kind <> TK.Str OrElse L(typ).Text.Trim("'"c).Trim().ToLowerInvariant() <> "bit" Then Continue For
+            Dim a As Integer = NextSig(L, MatchParen(L, open))
+            Dim saidAs As Boolean = a < L.Count AndAlso L(a).Isw("AS")
+            If saidAs Then a = NextSig(L, a)
+            If a < L.Count AndAlso L(a).IsName AndAlso (saidAs OrElse L(a).Kind = TK.Quoted OrElse Not (L(a).Isw(NotOperand) OrElse L(a).Isw(notAlias))) Then r.Add(L(a).Name)
+        Next
+        Return r
     End Function
 
     ''' <summary>
