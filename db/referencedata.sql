@@ -266,3 +266,12 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('HSHLDCHRSN', '1', 'Moved', 1, 'Y', 'N', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('HSHLDCHRSN', '2', 'Custody change', 2, 'Y', 'N', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('HSHLDCHRSN', '3', 'Entered in error', 3, 'Y', 'N', 'N');
+
+-- DuplicateParticipantConfiguration: the state's tests for potential duplicate participants (055
+-- DuplicateParticipantFinder4 / DuplicateParticipantComparer, 062 frmPotentialDuplicateParticipants shows the
+-- IncludeInDisplay ones as columns). FieldCriteriaID is the column's position in uspGetDuplicateParticipantData:
+-- 4 LASTNAME and 2 FIRSTNAME by sound (letters only), 1 DATEOFBIRTH the same day, 22 GENDER the same code.
+INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, TableName, ColumnName, DataType, IncludeInDisplay, SortOrder, IncludeInCompare, CharacterMatchLimit, DateMatchVariance, RemoveSpacesAndSpecial, TypeOfCompare) VALUES (4, 'Last Name', 'MEMBER', 'LASTNAME', 'String', 'Y', 1, 'Y', NULL, NULL, 'Y', 'Soundex');
+INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, TableName, ColumnName, DataType, IncludeInDisplay, SortOrder, IncludeInCompare, CharacterMatchLimit, DateMatchVariance, RemoveSpacesAndSpecial, TypeOfCompare) VALUES (2, 'First Name', 'MEMBER', 'FIRSTNAME', 'String', 'Y', 2, 'Y', NULL, NULL, 'Y', 'Soundex');
+INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, TableName, ColumnName, DataType, IncludeInDisplay, SortOrder, IncludeInCompare, CharacterMatchLimit, DateMatchVariance, RemoveSpacesAndSpecial, TypeOfCompare) VALUES (1, 'Date of Birth', 'MEMBER', 'DATEOFBIRTH', 'Date', 'Y', 3, 'Y', NULL, 0, 'N', 'Exact');
+INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, TableName, ColumnName, DataType, IncludeInDisplay, SortOrder, IncludeInCompare, CharacterMatchLimit, DateMatchVariance, RemoveSpacesAndSpecial, TypeOfCompare) VALUES (22, 'Gender', 'MEMBER', 'GENDER', 'String', 'Y', 4, 'Y', NULL, NULL, 'N', 'Exact');

@@ -3639,24 +3639,6 @@ CREATE TABLE BASEFOODCOMBINATIONMAXIMUM (
     PRIMARY KEY (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BASEFOODCATEGORYID2, AMOUNTBREASTFEEDING)
 );
 
--- BatchIssue: Mapping/BaseMappings.vb
-CREATE TABLE BatchIssue (
-    BatchIssueID int NOT NULL,
-    IssueDate datetime NULL,
-    IssuedBy varchar(50) NULL,
-    NumberOfChecks int NULL,
-    AgencyId varchar(3) NULL,
-    ServiceSiteId varchar(3) NULL,
-    VoidedDate datetime NULL,
-    VoidedUser varchar(50) NULL,
-    VoidedReason varchar(1) NULL,
-    CreateUserID varchar(20) NULL,
-    CreateDttm datetime NULL,
-    ModifyUserID varchar(20) NULL,
-    ModifyDttm datetime NULL,
-    PRIMARY KEY (BatchIssueID)
-);
-
 -- BatchIssueDetail: Mapping/BaseMappings.vb
 CREATE TABLE BatchIssueDetail (
     BatchIssueID int NOT NULL,
@@ -7449,19 +7431,6 @@ CREATE TABLE V_WAITINGLISTSUMMARY (
     TOTI int NULL
 );
 
--- V_XFER_HISTORY (a view in the product; a table here): Mapping/XferHistoryListItemMapping.vb
-CREATE TABLE V_XFER_HISTORY (
-    STATEWICID varchar(8) NULL,
-    FIRSTNAME varchar(20) NULL,
-    LASTNAME varchar(25) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    XFERFROM varchar(102) NULL,
-    XFERTO varchar(102) NULL,
-    STAFFID varchar(20) NULL,
-    EFFECTIVEDATE datetime NULL,
-    EFFECTIVETIME varchar(8) NULL
-);
-
 -- WAITINGLIST: Mapping/WaitingListMapping.vb
 CREATE TABLE WAITINGLIST (
     STATEWICID varchar(8) NOT NULL,
@@ -11113,3 +11082,35 @@ LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERB
 LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
 LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE
 LEFT JOIN REFERENCEDICTIONARY ds ON ds.CATEGORY = 'INVITEMSTATUS' AND ds.EXTERNALID = it.STATUS;
+
+-- V_XFER_HISTORY as the view it is in the product (it replaces the empty table above, which no transfer filled):
+-- 030 frmXferHistory → ParticipantSearch.GetXferHistory (Mapping/XferHistoryListItemMapping.vb). One row a
+-- TRANSFERHISTORY row (written by ParticipantManager.XferParticipant) with the member's name; From/To are the
+-- agency and clinic ("010/011", the report's FromAgSS/ToAgSS), the staff the user who recorded the transfer.
+CREATE VIEW V_XFER_HISTORY AS
+SELECT t.STATEWICID AS STATEWICID, m.FIRSTNAME AS FIRSTNAME, m.LASTNAME AS LASTNAME, m.MIDDLEINITIAL AS MIDDLEINITIAL,
+       COALESCE(t.FROMAGENCYID, '') || '/' || COALESCE(t.FROMSERVICESITEID, '') AS XFERFROM,
+       COALESCE(t.TOAGENCYID, '') || '/' || COALESCE(t.TOSERVICESITEID, '') AS XFERTO,
+       COALESCE(t.CREATEUSERID, t.MODIFYUSERID) AS STAFFID, t.EFFECTIVEDATE AS EFFECTIVEDATE, t.EFFECTIVETIME AS EFFECTIVETIME
+FROM TRANSFERHISTORY t
+LEFT JOIN MEMBER m ON m.STATEWICID = t.STATEWICID;
+
+-- BatchIssue again, its key now an IDENTITY column as on SQL Server: the batch header is saved first with zero
+-- checks to be given its BatchIssueID (BatchIssueMapping marks BatchIssueID FieldTypeEnum.Identity; 030
+-- frmBatchIssueOptions / frmBatchIssueOptionsReprint save it through FoodInstrumentServiceAgent.SaveBatchIssue and
+-- lock, detail and error rows by the id read back). The table made above from the mapping is dropped here.
+CREATE TABLE BatchIssue (
+    BatchIssueID int IDENTITY(1,1) NOT NULL,
+    IssueDate datetime NULL,
+    IssuedBy varchar(50) NULL,
+    NumberOfChecks int NULL,
+    AgencyId varchar(3) NULL,
+    ServiceSiteId varchar(3) NULL,
+    VoidedDate datetime NULL,
+    VoidedUser varchar(50) NULL,
+    VoidedReason varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDttm datetime NULL
+);

@@ -1,0 +1,71 @@
+Imports WIC.ServiceAgents
+Imports WIC.Shared.Security
+
+''' <summary>
+''' P12 Batch issue (030 frmBatchIssueOptions: SaveBatchIssue for the batch id, LockHouseholdsForBatch, UnlockBatch
+''' after printing; frmBatchIssueVoid: UpdateBatchIssue; frmBatchIssueHistory: GetBatchIssueHistory with its void
+''' status filter, FoodInstrumentServiceAgent.VoidedCheckStatusEnum) for two households at 010/011.
+''' </summary>
+Public Class BatchIssueJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    ''' <summary>The batch header as frmBatchIssueOptions saves it before locking, with zero checks.</summary>
+    Private Shared Function SaveNewBatch() As Integer
+        Dim batch As New WIC.FoodInstruments.BatchIssue
+        batch.AgencyId = "010" : batch.ServiceSiteId = "011" : batch.IssueDate = Today
+        batch.IssuedBy = New AuthenticationManager().CurrentUser.UserId
+        batch.NumberOfChecks = 0
+        Return Instance.FoodInstrumentServiceAgent().SaveBatchIssue(batch).BatchIssueID
+    End Function
+
+    Private Shared Function Lock(batchId As Integer, households As String(), members As String()) As List(Of String)
+        Return Instance.ParticipantServicesAgent().LockHouseholdsForBatch(households.ToList(), members.ToList(), batchId, ApplicationManager.CurrentStaffMember.Identity.Name, Environment.MachineName)
+    End Function
+
+    ''' <summary>The history's rows, read as a plain DataSet (the typed table's members need System.Data.DataSetExtensions).</summary>
+    Private Shared Function Rows(history As System.Data.DataSet) As List(Of System.Data.DataRow)
+        Return history.Tables("BatchIssueHistory").Rows.Cast(Of System.Data.DataRow)().ToList()
+    End Function
+
+    Private Shared Function History(status As FoodInstrumentServiceAgent.VoidedCheckStatusEnum, Optional householdId As String = "") As Integer()
+        Return Rows(Instance.FoodInstrumentServiceAgent().GetBatchIssueHistory("", householdId, "010", "011", "", "", 0, status)).
+            Select(Function(r) CInt(r("BatchIssueID"))).OrderBy(Function(i) i).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ABatchLocksItsHouseholdsShowsInTheHistoryAndTheVoidStatusFilterSeparatesVoidedBatches()
+        AddHousehold("10000001")
+        AddMember("20000001", "10000001", "Ann", Today.AddYears(-30), "P")
+        AddHousehold("10000002")
+        AddMember("20000002", "10000002", "Bea", Today.AddYears(-25), "P")
+
+        Dim first = SaveNewBatch()
+        Assert.Empty(Lock(first, {"10000001", "10000002"}, {"20000001", "20000002"}))
+        ' A second batch for the first household while the first batch still holds it: reported as already locked.
+        Dim second = SaveNewBatch()
+        Assert.NotEqual(first, second)
+        Assert.Equal({"10000001"}, Lock(second, {"10000001"}, {"20000001"}))
+        Instance.ParticipantServicesAgent().UnlockBatch(first)
+        Instance.ParticipantServicesAgent().UnlockBatch(second)
+        Assert.Empty(Lock(SaveNewBatch(), {"10000002"}, {"20000002"}))
+
+        ' frmBatchIssueVoid voids the entire second batch ("1" Printed in error).
+        Instance.FoodInstrumentServiceAgent().UpdateBatchIssue(second, Today, "clinic1", "1", "clinic1", Now)
+
+        Dim all = History(FoodInstrumentServiceAgent.VoidedCheckStatusEnum.All)
+        Assert.Equal(3, all.Length)
+        Assert.Equal(all.Where(Function(i) i <> second), History(FoodInstrumentServiceAgent.VoidedCheckStatusEnum.NotVoided))
+        Assert.Equal({second}, History(FoodInstrumentServiceAgent.VoidedCheckStatusEnum.Voided))
+        ' By household: the batches that locked it.
+        Assert.Equal({first, second}, History(FoodInstrumentServiceAgent.VoidedCheckStatusEnum.All, "10000001"))
+        Dim voided = Rows(Instance.FoodInstrumentServiceAgent().GetBatchIssueHistory("", "", "010", "011", "", "", second, FoodInstrumentServiceAgent.VoidedCheckStatusEnum.All)).Single()
+        Assert.Equal(Today.ToString("MM/dd/yyyy"), voided("VoidedDate"))
+        Assert.Equal("Printed in error", voided("VoidReasonDesc"))
+    End Sub
+
+End Class

@@ -1,0 +1,73 @@
+Imports WIC.ServiceAgents
+
+''' <summary>
+''' P13 Transfer history (030 frmXferHistory → GetXferHistory, read from V_XFER_HISTORY) of a member brought to
+''' another clinic of the agency (062 frmSelectOtherMember, XferParticipant): found by WIC id, by name prefix and by a
+''' date range holding the day of the transfer, not by one that misses it.
+''' </summary>
+Public Class TransferHistoryJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub AMemberTransferredToAnotherClinicIsListedWithTheClinicsSheMovedBetween()
+        AddHousehold("10000001")
+        AddMember("20000001", "10000001", "Ann", Today.AddYears(-30), "P")
+        AddMember("20000002", "10000001", "Cody", Today.AddYears(-2), "C")
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        agent.XferParticipant("20000001", "010", "012")
+
+        Dim byId = agent.GetXferHistory("20000001", "", "", "", "", "").Cast(Of WIC.Participant.XferHistoryListItem)().Single()
+        Assert.Equal("Lee Ann 010/011 > 010/012", byId.LastName & " " & byId.FirstName & " " & byId.XferFrom & " > " & byId.XferTo)
+        Assert.Equal(Today, byId.EffectiveDate)
+        Assert.False(String.IsNullOrEmpty(byId.StaffId))
+
+        Dim day = Today.ToString("MM/dd/yyyy")
+        Assert.Equal({"20000001"}, agent.GetXferHistory("", "Le", "An", "", day, day).Cast(Of WIC.Participant.XferHistoryListItem)().Select(Function(x) x.StateWicId))
+        Dim yesterday = Today.AddDays(-1).ToString("MM/dd/yyyy")
+        Assert.Empty(agent.GetXferHistory("", "Lee", "", "", yesterday, yesterday))
+        Assert.Empty(agent.GetXferHistory("20000002", "", "", "", "", ""))
+    End Sub
+
+End Class
+
+''' <summary>
+''' P13 / Y6 Potential duplicate participants (062 frmPotentialDuplicateParticipants) under the state's tests
+''' (DuplicateParticipantConfiguration: last and first name by sound, date of birth, gender): the pairs of the WIC ids
+''' entered, scored by the tests they pass; the state's search over every participant (FindDuplicateParticipants)
+''' stores the pair that passes them all, which the state-defined list then shows.
+''' </summary>
+Public Class PotentialDuplicateParticipantsJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub TwoMembersAlikeInNameBirthAndGenderArePotentialDuplicates()
+        AddHousehold("10000001")
+        AddMember("20000001", "10000001", "Ann", New Date(1995, 4, 12), "P")
+        AddMember("20000002", "10000001", "Anne", New Date(1995, 4, 12), "P")
+        AddMember("20000003", "10000001", "Cody", New Date(2024, 6, 1), "C")
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        Dim pairs = agent.GetPotentialDuplicateParticipantsByStateWicIDs("20000001,20000002,20000003,").Cast(Of WIC.Participant.DuplicateParticipant)()
+        Assert.Equal({"20000001/20000002:100", "20000001/20000003:50", "20000002/20000003:50"},
+                     pairs.Select(Function(p) p.StateWICID1 & "/" & p.StateWICID2 & ":" & p.PercentMatch).OrderBy(Function(s) s))
+
+        agent.FindDuplicateParticipants()
+        ' The typed tables are read through DataSet, as the form's grid binds them.
+        Dim listed As System.Data.DataSet = agent.GetPotentialDuplicateParticipants("010", 100)
+        Assert.Equal({"20000001/20000002 Lee, Ann & Lee, Anne"}, listed.Tables(0).Rows.Cast(Of System.Data.DataRow)().Select(Function(r) r("StateWICID1") & "/" & r("StateWICID2") & " " & r("DisplayName1") & " & " & r("DisplayName2")))
+        Dim otherAgency As System.Data.DataSet = agent.GetPotentialDuplicateParticipants("099", 100)
+        Assert.Equal(0, otherAgency.Tables(0).Rows.Count)
+    End Sub
+
+End Class
