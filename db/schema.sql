@@ -10257,7 +10257,7 @@ CREATE TABLE VendorCompletedCertificationSteps (
 -- V_ALERT: 055 Mapping/AlertListItemMapping.vb (ParticipantManager.GetHouseholdAlerts, GetParticipantWithAlerts;
 -- the folder's alert pop-up and Manage Alerts, 011 frmHouseholdAlerts). In the product a view: the alerts (ALERT)
 -- with the first, last and middle name of the member each is about (none for an alert of the household alone).
--- Made a table earlier in this file; replaced here by the view, so alerts saved in ALERT show at once.
+-- Alerts saved in ALERT show at once.
 CREATE VIEW V_ALERT AS
 SELECT a.ALERTID, a.HOUSEHOLDID, a.STATEWICID, a.PROTECTED, a.MESSAGETEXT, a.ACTIVEDATE, a.HOUSEHOLDDISPLAY,
        a.FMALERT, a.UPDATERECORD, m.FIRSTNAME AS MEMBERFIRSTNAME, m.LASTNAME AS MEMBERLASTNAME,
@@ -10675,9 +10675,8 @@ LEFT JOIN APPOINTMENTRESOURCE r ON r.APPOINTMENTRESOURCEID = a.APPOINTMENTRESOUR
 
 -- HouseholdLock: the benefit issuance locks of households (055 ParticipantManager.CheckForHouseholdLock /
 -- CreateHouseholdLock / UnlockHousehold, the folder's Issue Benefits (011 frmParticipantFolder IssueChecks) and
--- the certification (045 frmCertifyApplicant); batch issuance locks and unlocks by BatchIssueID). Made above from
--- the mapping (HouseholdLockItemMapping, used by no code, which spells the unlock column Unlockedttm); replaced here
--- by the table the code's SQL writes and reads: the id is given by the database on insert (an identity in the
+-- the certification (045 frmCertifyApplicant); batch issuance locks and unlocks by BatchIssueID). The table the code's
+-- SQL writes and reads (HouseholdLockItemMapping, used by no code, spells the unlock column Unlockedttm): the id is given by the database on insert (an identity in the
 -- product), UnlockedDttm NULL marks a lock still held, and the batch it was taken for.
 CREATE TABLE HouseholdLock (
     HouseholdLockId INTEGER PRIMARY KEY,
@@ -10698,7 +10697,7 @@ CREATE TABLE HouseholdLock (
 -- V_STAFFMEMBER: 022 Mapping/StaffMemberMapping.vb (SystemManager.GetClinicStaffMembers; the participant folder's
 -- demographics tab lists a clinic's staff to pick the member's staff member, 062 ctlDemographics). In the product a
 -- view: each user (USERPROFILE) who holds a role at a clinic's location (USERLOCATIONROLE, LOCATION), with the
--- clinic and the user's first and last name. Made a table earlier in this file; replaced here by the view.
+-- clinic and the user's first and last name.
 CREATE VIEW V_STAFFMEMBER AS
 SELECT DISTINCT u.USERID AS USERID, l.AgencyID AS AGENCYID, l.ServiceSiteID AS SERVICESITEID,
        RTRIM(IFNULL(u.FIRSTNAME, '')) || ' ' || RTRIM(IFNULL(u.LASTNAME, '')) AS NAME
@@ -10711,8 +10710,7 @@ JOIN USERPROFILE u ON u.USERID = r.USERID;
 -- outreach list's search by id, infant birth date or demographics, 019 frmNonWicWomanList.Search). In the product a
 -- view: one row per infant of each outreach woman (NonWicWomanInfant), repeating the woman's fields (NonWicWoman,
 -- whose mailing columns are named as the list item's properties); a woman with no infant gives one row with empty
--- infant fields (as NonWicWomanInfantListItems.AddNewWomanAndInfants builds the list after a save). Made a table
--- earlier in this file; dropped and replaced here by the view (the stand-in takes no DROP ... IF EXISTS).
+-- infant fields (as NonWicWomanInfantListItems.AddNewWomanAndInfants builds the list after a save).
 CREATE VIEW V_NONWICWOMANINFANTLIST AS
 SELECT w.NonWicWomanId AS NonWicWomanId, w.LastName AS LastName, w.FirstName AS FirstName,
        w.MiddleInitial AS MiddleInitial, w.MailAddress AS Address, w.MailCity AS City, w.MailState AS State,
@@ -10730,7 +10728,7 @@ LEFT JOIN NonWicWomanInfant i ON i.NonWicWomanId = w.NonWicWomanId;
 -- member's LocationId (frmItem: CurrentStaffMember.Location.LocationId, as it does to
 -- GetInventoryConsignedForProductClinic, which turns it into the inventory location by INVENTORYLOCATION.LOCATIONID),
 -- so the column InventoryLocationId carries the LOCATIONID of the inventory location the stock is consigned to.
--- Made a table earlier in this file; dropped and replaced here by the view.
+--
 CREATE VIEW V_PRODUCTS_CLINIC AS
 SELECT DISTINCT p.PRODUCTID AS ProductId,
        TRIM(COALESCE(m.NAME, '') || ' ' || COALESCE(b.DESCRIPTION, '') || ' ' || COALESCE(t.DESCRIPTION, '')) AS PRODUCTNAME,
@@ -10753,8 +10751,7 @@ LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.E
 -- is tracked (INVENTORY.ISTRACKED), the tracked item's serial number and status (INVENTORYITEM), the date it came
 -- back, and the customer it went to (CUSTOMER): GetIssuanceHistory filters on StateWicId (a participant) or
 -- NonWicWomanId (an outreach woman), and counselor mode keeps the rows with a counselor's name ("Last, First M" of
--- BFCOUNSELOR: 25 + 2 + 20 + 1 + 1 = 49, empty when the customer is no counselor). Made a table earlier in this
--- file; dropped and replaced here by the view.
+-- BFCOUNSELOR: 25 + 2 + 20 + 1 + 1 = 49, empty when the customer is no counselor).
 CREATE VIEW V_BREASTPUMPISSUANCE AS
 SELECT ii.INVENTORYISSUEDID AS InventoryIssuedId, ii.INVENTORYID AS InventoryId, ii.INVENTORYITEMID AS InventoryItemId,
        ii.CUSTOMERID AS CUSTOMERID, inv.PRODUCTID AS ProductId, ii.ISSUEDDATE AS IssuedDate, ii.QUANTITY AS Quantity,
@@ -10781,7 +10778,7 @@ LEFT JOIN BFCOUNSELOR bc ON bc.BFCOUNSELORID = cu.BFCOUNSELORID;
 -- LoadMember). In the product a view: one row per member (MEMBER) with its household's mailing address
 -- (HOUSEHOLD), its clinic's follow-up method and frequency (SERVICESITE), its WIC category's description
 -- (WICSTATUS) and its name as the calendar shows it ("Last First M", as 043 CalendarManager's appointment query
--- builds MemberName). Made a table earlier in this file; replaced here by the view.
+-- builds MemberName).
 CREATE VIEW V_MEMBERLIST AS
 SELECT m.AGENCYID AS AgencyId, m.SERVICESITEID AS ServiceSiteId, m.HOUSEHOLDID AS HouseHoldId,
        m.STATEWICID AS StateWicId, m.FIRSTNAME AS FirstName,
@@ -10804,8 +10801,7 @@ LEFT JOIN WICSTATUS w ON w.WICSTATUS = m.WICSTATUS;
 -- was not kept, with its type (APPOINTMENTTYPE; a class is 'Group Nutrition' with its class type's TOPIC as the
 -- group topic), the member (name "Last First M" as the calendar builds it, WicStatus the WIC category code the
 -- window filters by, WicCategory its description), the household's mailing address, telephone and preferred
--- language, the agency and clinic names, and the follow-up recorded on it. Made a table earlier in this file;
--- replaced here by the view.
+-- language, the agency and clinic names, and the follow-up recorded on it.
 CREATE VIEW V_MissedAppointments AS
 SELECT a.APPOINTMENTID AS AppointmentId, a.APPOINTMENTDATE AS AppointmentDate, a.STATEWICID AS StateWicID,
        a.HOUSEHOLDID AS HouseholdId, a.APPOINTMENTTYPEID AS AppointmentTypeID, t.DESCRIPTION AS AppointmentType,
@@ -10896,7 +10892,7 @@ CREATE TABLE CHILD (
 -- last one, and voided sets are told apart). In the product a view: one row per food instrument of each food
 -- instrument set (FOODINSTRUMENTSET, FOODINSTRUMENT; a set without instruments gives one row with empty instrument
 -- fields), with the set's dates and the instrument's serial number, delivery type and void / stolen / lost / paid
--- dates, and the member's name (MEMBER, "Last, First"). Made a table earlier in this file; dropped and replaced here.
+-- dates, and the member's name (MEMBER, "Last, First").
 CREATE VIEW V_OUTSTANDINGSETS AS
 SELECT s.FIRSTUSEDATE AS FirstUseDate, f.VOIDEDDATE AS VoidedDate, f.REPORTEDSTOLENDATE AS ReportedStolenDate,
        f.REPORTEDLOSTDATE AS ReportedLostDate, s.LASTUSEDATE AS LastUseDate, s.ISSUEDDATE AS IssuedDate,
@@ -10949,12 +10945,12 @@ LEFT JOIN REFERENCEDICTIONARY tr ON tr.CATEGORY = 'TERMREASON' AND tr.EXTERNALID
 -- as one serial-numbered item and an untracked row as a stock level, consigns from it). In the product a view: one row
 -- per item (INVENTORYITEM) of tracked inventory, quantity 1, with its serial number, status and inventory location, and
 -- one row per untracked inventory (and per tracked inventory with no item yet) with QUANTITYINSTOCK as its quantity;
--- the product named as in V_PRODUCTS_CLINIC. Made a table earlier in this file; dropped and replaced here by the view.
+-- the product named as in V_PRODUCTS_CLINIC.
 -- V_INVENTORYLOCATION_CLINIC: 051 WIC/Inventory/Mapping/InventoryLocationClinicItemMapping.vb
 -- (InventoryManager.GetInventoryLocationClinicItems; frmManageConsignedBreastpumps fills its clinic list from it and
 -- passes the chosen LocationId to GetConsignedBreastpumpItems). In the product a view: the inventory locations that are
 -- clinics (INVENTORYLOCATION.LOCATIONISCLINIC = 'Y'), by the clinic's LOCATIONID as V_PRODUCTS_CLINIC keys them, with
--- the location's name. Made a table earlier in this file; dropped and replaced here by the view.
+-- the location's name.
 CREATE VIEW V_INVENTORYLOCATION_CLINIC AS
 SELECT il.LOCATIONID AS LOCATIONID, il.NAME AS DESCRIPTION
 FROM INVENTORYLOCATION il
@@ -10967,12 +10963,12 @@ WHERE il.LOCATIONISCLINIC = 'Y';
 -- item of tracked inventory (INVENTORYITEM) that sits at an inventory location (INVENTORYLOCATION), with its product's
 -- manufacturer, brand, type and subclass descriptions, the location's LOCATIONID and name, the item's status, its
 -- description as a disposition (REFERENCEDICTIONARY INVITEMSTATUS), its status date, loaned-to location and the date it
--- was last consigned there (INVENTORYITEMHISTORY, status C). Made a table earlier in this file; dropped and replaced.
+-- was last consigned there (INVENTORYITEMHISTORY, status C).
 -- V_BFContactTopics: 042 Mapping/Common.vb BFCounselorContactListItemMapping (BreastFeedingManager
 -- .GetBFCounselorContactHistory by STATEWICID, and SaveBFCounselorContact reads the saved contact back through it by
 -- BFCOUNSELORCONTACTID; 028 frmContactHistory shows "date counselor" per contact). In the product a view: each
 -- counselor contact (BFCOUNSELORCONTACT) with its counselor's name ("Last, First M" of BFCOUNSELOR, as
--- V_BREASTPUMPISSUANCE names counselors). Made a table earlier in this file; dropped and replaced here by the view.
+-- V_BREASTPUMPISSUANCE names counselors).
 CREATE VIEW V_BFContactTopics AS
 SELECT c.BFCOUNSELORID AS BFCOUNSELORID, c.BFCOUNSELORCONTACTID AS BFCOUNSELORCONTACTID,
        RTRIM(COALESCE(bc.LASTNAME, '') || ', ' || COALESCE(bc.FIRSTNAME, '') || ' ' || COALESCE(bc.MIDDLEINITIAL, '')) AS CounselorName,
@@ -10981,12 +10977,9 @@ SELECT c.BFCOUNSELORID AS BFCOUNSELORID, c.BFCOUNSELORCONTACTID AS BFCOUNSELORCO
 FROM BFCOUNSELORCONTACT c
 LEFT JOIN BFCOUNSELOR bc ON bc.BFCOUNSELORID = c.BFCOUNSELORID;
 
--- The two views just above are replaced here: their mappings (BFInventoryListItemMapping, ConsignedBreastpumpItemMapping)
--- read ISTRACKED as a bit (DataType.Bit), so INVENTORY.ISTRACKED 'Y'/'N' is given as 1/0.
 -- V_ORDERREQUEST_DETAIL: 051 WIC/Inventory/Mapping/OrderRequestListItemMapping.vb (InventoryManager.GetOrderRequests by
 -- order date range, supplier and a status other than cancelled "03"; 025 frmManageOrders lists the orders by it). In the
--- product a view: each order (ORDERREQUEST) with its supplier's name (EXTERNALVENDOR). Made a table earlier in this file;
--- dropped and replaced here by the view.
+-- product a view: each order (ORDERREQUEST) with its supplier's name (EXTERNALVENDOR).
 CREATE VIEW V_ORDERREQUEST_DETAIL AS
 SELECT o.ORDERREQUESTID AS ORDERREQUESTID, o.EXTERNALVENDORID AS EXTERNALVENDORID, o.ORDERDATE AS ORDERDATE,
        v.NAME AS EXTERNALVENDORNAME, o.STATUS AS STATUS
@@ -11041,9 +11034,10 @@ FROM FOODINSTRUMENT f
 JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
 LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID;
 
--- V_BREASTFEEDING_INVENTORY and V_CONSIGNED_BREASTPUMPS (above) replaced once more: their mappings read ISTRACKED as a
--- bit (DataType.Bit), so the view gives it as CAST(... AS bit) from INVENTORY.ISTRACKED 'Y'/'N', as SQL Server does
--- (the stand-in types such a column as bit).
+-- V_BREASTFEEDING_INVENTORY (the breastfeeding equipment stock, 025 frmManageInventory) and V_CONSIGNED_BREASTPUMPS
+-- (the pumps consigned to clinics, 025 frmManageConsignedBreastpumps), in the product views: their mappings
+-- (BFInventoryListItemMapping, ConsignedBreastpumpItemMapping) read ISTRACKED as a bit, so the views give it as
+-- CAST(... AS bit) from INVENTORY.ISTRACKED 'Y'/'N'.
 CREATE VIEW V_BREASTFEEDING_INVENTORY AS
 SELECT p.PRODUCTID AS ProductId,
        TRIM(COALESCE(m.NAME, '') || ' ' || COALESCE(b.DESCRIPTION, '') || ' ' || COALESCE(t.DESCRIPTION, '')) AS PRODUCTNAME,
