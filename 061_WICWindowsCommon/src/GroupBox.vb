@@ -135,9 +135,15 @@ Partial Public Class GroupBox
     ''' <param name="pevent"></param>
     ''' --------------------------------------------------------------------------------
     <DebuggerStepThrough()> Protected Overrides Sub OnPaint(ByVal pevent As System.Windows.Forms.PaintEventArgs)
-        ' This runs only while UserPaint is on. The base is not called, so this code paints
-        ' only the parent background and no border or caption.
-        DrawBackGround(pevent)
+        ' A box in the System style has its border and caption drawn by the system: where that
+        ' paint comes here (Mono paints every control through OnPaint) the base draws them.
+        ' Otherwise the base is not called, so this code paints only the parent background and
+        ' no border or caption.
+        If Me.FlatStyle = System.Windows.Forms.FlatStyle.System Then
+            MyBase.OnPaint(pevent)
+        Else
+            DrawBackGround(pevent)
+        End If
     End Sub
 
     ''' --------------------------------------------------------------------------------
