@@ -30,6 +30,31 @@ Public Class BusinessRulesTests
         Assert.True(WIC.LocalCache.BusinessRules.TheStateUsesLocalMIMETOServers())
     End Sub
 
+    ''' <summary>
+    ''' Every category that GetCategoryName names has its row in db/referencedata.sql (a getter throws for one without),
+    ''' and the external search the Participant List asks about first is off.
+    ''' </summary>
+    <Fact>
+    Public Sub EveryRuleTheCodeReadsIsInTheShippedDataAndTheExternalSearchIsOff()
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static
+        Dim rulesType = GetType(WIC.LocalCache.BusinessRules)
+        Dim categoryName = rulesType.GetMethod("GetCategoryName", flags, Nothing, {GetType(WIC.LocalCache.BusinessRules.BusinessRulesTypeEnum)}, Nothing)
+        Dim readRule = rulesType.GetMethod("GetBusinessRule", flags, Nothing, {GetType(WIC.LocalCache.BusinessRules.BusinessRulesTypeEnum), GetType(Boolean), GetType(Boolean)}, Nothing)
+        Dim missing As New List(Of String)
+        For Each category As WIC.LocalCache.BusinessRules.BusinessRulesTypeEnum In [Enum].GetValues(GetType(WIC.LocalCache.BusinessRules.BusinessRulesTypeEnum))
+            Dim name As String
+            Try
+                name = CStr(categoryName.Invoke(Nothing, {category}))
+            Catch ex As Reflection.TargetInvocationException
+                Continue For ' a member with no category
+            End Try
+            If readRule.Invoke(Nothing, {category, True, False}) Is Nothing Then missing.Add(name)
+        Next
+
+        Assert.Empty(missing)
+        Assert.False(WIC.LocalCache.BusinessRules.IsExternalSearchEnabled())
+    End Sub
+
     <Fact>
     Public Sub APostpartumCertificationRunsSixMonthsToTheMonthEndAndStopsBeforeTheWeekend()
         Dim participant As New Participant()

@@ -37,7 +37,7 @@ Public Class DefaultPrescriptionTests
         helper.ExecuteNonQuery("INSERT INTO WICSTATUS (WICSTATUS, Description) VALUES ('P', 'Pregnant')")
         For Each rule In {"BF|11", "CHILD|12", "INFANT|13", "NONBF|14", "PREGNANT|"}
             Dim parts = rule.Split("|"c)
-            helper.ExecuteNonQuery(String.Format("INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('DEFAULT_FOOD_PKG_{0}', '{1}', 'Default food package')", parts(0), parts(1)))
+            helper.ExecuteNonQuery(String.Format("UPDATE STATEBUSINESSRULES SET VALUE = '{1}' WHERE CATEGORYID = 'DEFAULT_FOOD_PKG_{0}'", parts(0), parts(1)))
         Next
 
         Assert.Equal(11, DefaultPackage(WIC.Common.Enums.WicStatusCode.BreastFeeding))
