@@ -77,20 +77,22 @@ static unsigned int argb_of(void *colour) {
 
 /* ---- uxtheme ---- */
 
-extern int GdipCreateFromHDC(void *hdc, void **graphics);
+extern int GdipGetDC(void *graphics, void **hdc);
+extern int GdipReleaseDC(void *graphics, void *hdc);
 extern int GdipCreateSolidFill(unsigned int argb, void **brush);
 extern int GdipFillRectangleI(void *graphics, void *brush, int x, int y, int width, int height);
 extern int GdipDeleteBrush(void *brush);
-extern int GdipDeleteGraphics(void *graphics);
 
 typedef struct { int left, top, right, bottom; } RECT;
 
-/* Paints the rectangle of the window's device context (under Mono the context is the GDI+
-   graphics that Graphics.GetHdc hands out) with what its parent shows behind it: the back colour
-   of the nearest ancestor that is not transparent. */
+/* Paints the rectangle of the window's device context with what its parent shows behind it: the
+   back colour of the nearest ancestor that is not transparent. Under Mono the device context that
+   Graphics.GetHdc hands out is the GDI+ graphics itself, busy until ReleaseHdc: it is freed for
+   the fill, which so keeps to its clip region (the area being painted) as on a Windows device
+   context, and taken again for the caller. */
 int DrawThemeParentBackground(intptr_t window, void *hdc, const RECT *rect) {
     void *control_class = forms_class("Control"), *ancestor = control_of(window);
-    void *colour, *graphics = NULL, *brush = NULL;
+    void *colour, *brush = NULL, *again;
     unsigned int argb = 0;
     int status;
     while (ancestor && (argb >> 24) == 0) {
@@ -98,13 +100,13 @@ int DrawThemeParentBackground(intptr_t window, void *hdc, const RECT *rect) {
         colour = ancestor ? call(control_class, ancestor, "get_BackColor", 0, NULL) : NULL;
         argb = colour ? argb_of(colour) : 0;
     }
-    if (!ancestor || !hdc || !rect || GdipCreateFromHDC(hdc, &graphics) != 0) return E_FAIL;
+    if (!ancestor || !hdc || !rect || GdipReleaseDC(hdc, hdc) != 0) return E_FAIL;
     status = GdipCreateSolidFill(argb, &brush);
     if (status == 0)
-        status = GdipFillRectangleI(graphics, brush, rect->left, rect->top,
+        status = GdipFillRectangleI(hdc, brush, rect->left, rect->top,
                                     rect->right - rect->left, rect->bottom - rect->top);
     if (brush) GdipDeleteBrush(brush);
-    GdipDeleteGraphics(graphics);
+    GdipGetDC(hdc, &again);
     return status == 0 ? S_OK : E_FAIL;
 }
 
