@@ -3495,31 +3495,22 @@ CREATE TABLE V_FI_REDEEMED (
     PAIDAMT decimal(18,2) NULL
 );
 
--- V_JOURNAL_LIST (a view in the product; a table here): Mapping/JournalListItemMapping.vb
-CREATE TABLE V_JOURNAL_LIST (
-    AccountingYear int NULL,
-    AccountingPeriod int NULL,
-    JournalStatusCode varchar(1) NULL,
-    PostedDate datetime NULL,
-    ValueTypeCode varchar(2) NULL,
-    JournalType varchar(2) NULL,
-    JournalId int NULL,
-    JournalSeq int NULL,
-    TransactionDate datetime NULL,
-    TransactionDescription varchar(200) NULL,
-    TransactionAmount decimal(18,2) NULL,
-    DebitCredit varchar(1) NULL,
-    PostPeriod varchar(1) NULL,
-    FundName varchar(120) NULL,
-    FinancialAccountName varchar(50) NULL,
-    NaturalAccountName varchar(50) NULL,
-    AgencyName varchar(50) NULL,
-    CreateUserId varchar(10) NULL,
-    FundId int NULL,
-    FinancialAccountCode int NULL,
-    NaturalAccountCode int NULL,
-    AgencyId varchar(3) NULL
-);
+-- V_JOURNAL_LIST: Mapping/JournalListItemMapping.vb; one row per journal entry, with its journal's year, period,
+-- status, type and creator and the names of its fund, accounts and agency.
+CREATE VIEW V_JOURNAL_LIST AS
+SELECT j.ACCTGYR AS AccountingYear, j.ACCTGPERIOD AS AccountingPeriod, j.JRNLSTATUSCD AS JournalStatusCode,
+       j.JRNLPOSTDT AS PostedDate, j.VALUETYPECD AS ValueTypeCode, j.JRNLTYPECD AS JournalType, e.JRNLID AS JournalId,
+       e.JRNLENTRYSEQ AS JournalSeq, e.TRANDT AS TransactionDate, e.TRANDESC AS TransactionDescription,
+       e.TRANAMT AS TransactionAmount, e.DEBITCREDITCD AS DebitCredit, e.POSTPERIODIND AS PostPeriod,
+       f.FUNDNAME AS FundName, fa.FINACCTNAME AS FinancialAccountName, na.NATURALACCTNAME AS NaturalAccountName,
+       a.NAME AS AgencyName, j.CREATEUSERID AS CreateUserId, e.FUNDID AS FundId, e.FINACCTCD AS FinancialAccountCode,
+       e.NATURALACCTCD AS NaturalAccountCode, e.AGENCYID AS AgencyId
+FROM JOURNALENTRY e
+JOIN JOURNAL j ON j.JRNLID = e.JRNLID
+LEFT JOIN FUND f ON f.FUNDID = e.FUNDID
+LEFT JOIN FINANCIALACCOUNT fa ON fa.FINACCTCD = e.FINACCTCD
+LEFT JOIN NATURALACCOUNT na ON na.NATURALACCTCD = e.NATURALACCTCD
+LEFT JOIN AGENCY a ON a.AGENCYID = e.AGENCYID;
 
 -- V_REBATE_PROJECTION (a view in the product; a table here): Mapping/DistributionItemMapping.vb
 CREATE TABLE V_REBATE_PROJECTION (

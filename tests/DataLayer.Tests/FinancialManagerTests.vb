@@ -43,4 +43,37 @@ Public Class FinancialManagerTests
         Assert.Equal(400, CInt(helper.ExecuteScalar("SELECT SUMMARYAMT FROM FINANCIALACCOUNTSUMMARY WHERE FUNDID = 1 AND ACCTGPERIOD = 3")))
     End Sub
 
+    <Fact>
+    Public Sub AJournalSavedWithItsEntriesIsFoundByItsPeriodWithTheNamesOfItsFundAndAccounts()
+        Dim manager As New FinancialManager()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO FUND (FUNDID, FUNDNAME) VALUES (7, 'Food Grant 2024')")
+        helper.ExecuteNonQuery("INSERT INTO FINANCIALACCOUNT (FINACCTCD, FINACCTNAME) VALUES (110, 'Food Benefits')")
+        helper.ExecuteNonQuery("INSERT INTO NATURALACCOUNT (NATURALACCTCD, NATURALACCTNAME) VALUES (510, 'Food Expense')")
+
+        Dim info As JournalInfo = Journal(75, 25)
+        info.Journal.AccountingPeriod = 4
+        info.Journal = manager.SaveJournal(info.Journal)
+        Dim sequence As Integer = 0
+        For Each entry As JournalEntry In info.JournalEntries
+            sequence += 1
+            entry.JournalId = info.Journal.JournalId
+            entry.JournalEntrySequence = sequence
+            entry.FundId = 7
+            entry.FinancialAccountCode = 110
+            entry.NaturalAccountCode = 510
+            entry.TransactionDate = #4/2/2024#
+            entry.DebitCreditCode = "D"
+            entry.TransactionDescription = "April payments"
+            manager.SaveJournalEntry(entry)
+        Next
+
+        Dim found As JournalListItems = manager.SearchJournal(Nothing, Nothing, 0, 2024, 4, "", 0, 0, 0, "", "", "", "")
+        Assert.Equal(2, found.Count)
+        Assert.Equal(info.Journal.JournalId, found(0).JournalId)
+        Assert.Equal("Food Grant 2024", found(0).FundName)
+        Assert.Equal("Food Expense", found(1).NaturalAccountName)
+        Assert.Equal(25D, found(1).TransactionAmount)
+    End Sub
+
 End Class
