@@ -10172,6 +10172,12 @@ CREATE TABLE WHOLESALER (
 -- V_EOD_SYSTEMDATETIME: the database's clock, which end-of-day processing (041 BatchProcessManager) stamps its changes with.
 CREATE VIEW V_EOD_SYSTEMDATETIME AS SELECT GETDATE() AS SystemDTTM;
 
+-- What the end-of-day purges (041 BatchProcessManager.DoPurgeRecords) delete: event logs over 14 days old, business
+-- hours over 90 days old, appointments over 3 months old.
+CREATE VIEW V_EOD_PURGE_OLDER_EVENTLOGS AS SELECT EVENTLOGID FROM EVENTLOG WHERE CREATEDTTM < DATEADD(day, -14, GETDATE());
+CREATE VIEW V_EOD_PURGE_OLD_BUSINESSHOURS AS SELECT BUSINESSDATE FROM BUSINESSHOUR WHERE BUSINESSDATE < DATEADD(day, -90, GETDATE());
+CREATE VIEW V_EOD_PURGE_APPOINTMENT AS SELECT APPOINTMENTID FROM APPOINTMENT WHERE APPOINTMENTDATE < DATEADD(month, -3, GETDATE());
+
 -- OfflineClinicFlag: the local (MIMETO) server's flag of the clinics working offline; WicSessionManager (031
 -- Startup.vb) and WIC.Utilities.SystemManager.IsAtleastOneClinicOffline count its rows with IsOffline = '1'.
 CREATE TABLE OfflineClinicFlag (

@@ -28,4 +28,33 @@ Public Class BatchProcessManagerTests
         Assert.Equal("N", helper.ExecuteScalar("SELECT TERMINATED FROM MEMBER WHERE STATEWICID = 'W3'"))
     End Sub
 
+    <Fact>
+    Public Sub AScheduledEndOfDayRunShowsAsScheduledCompletedWithItsLogMessagesUntilTheyArePurged()
+        Dim helper = mServer.NewHelper()
+        For Each age As Integer In {20, 2}
+            helper.ExecuteNonQuery(String.Format("INSERT INTO EVENTLOG (EVENTLOGID, CREATEDTTM) VALUES ({0}, '{1:MM/dd/yyyy}')", age, Today.AddDays(-age)))
+        Next
+        Dim manager As New BatchProcessManager()
+        manager.SaveScheduledJobControl("WICEOD", True, False)
+        Dim started As DateTime = manager.GetCurrentDBDateTime()
+        manager.UpdateProcessStatus("WICEOD", False)
+        Assert.True(manager.IsProcessAlreadyRunning("WICEOD"))
+        manager.DoPurgeRecords()
+        manager.SaveScheduledJobStatus("WICEOD", started, 0)
+        manager.UpdateProcessStatus("WICEOD", True)
+
+        Assert.Equal(2, CInt(helper.ExecuteScalar("SELECT EVENTLOGID FROM EVENTLOG")))
+        Dim status As BatchProcessStatus = manager.GetBatchProcessStatus("WICEOD")
+        Assert.True(status.HasScheduled)
+        Assert.False(status.HasErrors)
+        Assert.Equal(Today, status.LastTranDate.Date)
+        Assert.False(manager.IsProcessAlreadyRunning("WICEOD"))
+        Dim messages As BatchProcessLogMessages = manager.GetBatchProcessLogMessages("WICEOD", Today, Today)
+        Assert.Equal(3, messages.Count)
+        Assert.Contains("PurgeAppointments3MonthsOld completed", messages.GetFormattedLogMessage().ToString())
+
+        manager.PurgeBatchProcessLogMessages("WICEOD", Today, Today)
+        Assert.Equal(0, manager.GetBatchProcessLogMessages("WICEOD", Today, Today).Count)
+    End Sub
+
 End Class
