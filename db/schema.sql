@@ -852,6 +852,19 @@ CREATE TABLE VQSUNDELIVEREDEMAIL (
 
 -- ======== 041_WICBatchProcess
 
+-- BANKRECONCILATIONTOTAL: the bank's paid total of a month (REPORTINGPERIOD yyyymm) and program, which the end-of-month
+-- bank reconciliation (041 BatchProcessManager.GetBankReconciliationStatus, SaveBankReconciliationTotal) keeps.
+CREATE TABLE BANKRECONCILATIONTOTAL (
+    REPORTINGPERIOD varchar(6) NOT NULL,
+    PROGRAMCODE varchar(1) NOT NULL,
+    PAIDTOTAL decimal(18,2) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (REPORTINGPERIOD, PROGRAMCODE)
+);
+
 -- BANKEXCEPTIONS: Mapping/BankReconciliationItemMapping.vb, 050_WICFoodInstruments/src/Mapping/BANKEXCEPTIONMapping.vb
 CREATE TABLE BANKEXCEPTIONS (
     ReportingPeriod varchar(6) NULL,

@@ -494,7 +494,7 @@ Friend Module TSql
                     End If
                     If t.Kind = TK.Word AndAlso Not (pv >= 0 AndAlso L(pv).Kind = TK.Dot) Then
                         Dim u As String = t.Up
-                        If nt IsNot Nothing AndAlso nt.Kind = TK.LParen Then
+                        If nt IsNot Nothing AndAlso nt.Kind = TK.LParen AndAlso u <> "TOP" Then
                             Select Case u
                                 Case "ISNULL" : L(i) = W("ifnull")
                                 Case "LEFT" : L(i) = W("tsql_left")
@@ -768,9 +768,18 @@ Friend Module TSql
     ''' SQL Server adds a datetime and a text as dates: the text is made a datetime (a time alone is that time on
     ''' day 0, 1900-01-01) and added, so APPOINTMENTDATE + '09:00' is that date at 09:00. Each a + b whose one
     ''' operand is a datetime (a datetime column, variable or date function) and the other a string becomes
-    ''' tsql_dateplus(a, b); string + string stays a concatenation.
+    ''' tsql_dateplus(a, b); string + string stays a concatenation. A datetime + a number adds days (dateValue + 1),
+    ''' where a datetime is also a name the statement gives a datetime (select @firstOfMonth as dateValue).
     ''' </summary>
     Private Sub DatePlus(ByVal L As List(Of Tok), ByVal ctx As IRewriteContext)
+        Dim dateNames As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+        For a = 0 To L.Count - 1
+            Dim n As Integer = NextSig(L, a)
+            If L(a).Isw("AS") AndAlso n < L.Count AndAlso L(n).IsName AndAlso PrevSig(L, a) >= 0 AndAlso IsOperandEnd(L(PrevSig(L, a))) Then
+                Dim le As Integer = PrevSig(L, a)
+                If IsDatey(L, OperandStart(L, le), le, ctx) Then dateNames.Add(L(n).Name)
+            End If
+        Next
         Dim k As Integer = 0
         While k < L.Count
             If L(k).Kind = TK.Op AndAlso L(k).Text = "+" Then
@@ -779,7 +788,8 @@ Friend Module TSql
                 If le >= 0 AndAlso rs < L.Count AndAlso IsOperandEnd(L(le)) Then
                     Dim ls As Integer = OperandStart(L, le)
                     Dim re As Integer = OperandEnd(L, rs)
-                    If (IsDatey(L, ls, le, ctx) AndAlso IsStringy(L, rs, re, ctx)) OrElse (IsStringy(L, ls, le, ctx) AndAlso IsDatey(L, rs, re, ctx)) Then
+                    Dim leftDate As Boolean = IsDatey(L, ls, le, ctx) OrElse (ls = le AndAlso L(le).IsName AndAlso dateNames.Contains(L(le).Name))
+                    If (leftDate AndAlso (IsStringy(L, rs, re, ctx) OrElse (rs = re AndAlso L(rs).Kind = TK.Num))) OrElse (IsStringy(L, ls, le, ctx) AndAlso IsDatey(L, rs, re, ctx)) Then
                         L.Insert(re + 1, New Tok(TK.RParen, ")"))
                         L(k) = New Tok(TK.Comma, ",")
                         L.Insert(ls, New Tok(TK.LParen, "("))

@@ -57,4 +57,21 @@ Public Class BatchProcessManagerTests
         Assert.Equal(0, manager.GetBatchProcessLogMessages("WICEOD", Today, Today).Count)
     End Sub
 
+    <Fact>
+    Public Sub TheMonthEndBankReconciliationGivesTheMonthsPaidBenefitsTheBanksTotalAndADailyTotalForEachDay()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, PROGRAMCODE, PAIDAMT, PAIDDATE) VALUES (1, '0', 12.5, '2024-04-03')")
+        helper.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, PROGRAMCODE, PAIDAMT, PAIDDATE) VALUES (2, '0', 7.5, '2024-04-03')")
+        Dim manager As New BatchProcessManager()
+        manager.SaveBankReconciliationTotal(#4/30/2024#, 20D)
+
+        Dim status As BankReconciliationStatus = manager.GetBankReconciliationStatus(#4/30/2024#)
+        Assert.Equal(20D, status.FoodInstrument(0).AmountPaid)
+        Assert.Equal(20D, status.Totals(0).AmountPaid)
+        Dim days As New DataSet()
+        days.ReadXml(New IO.StringReader(status.DailyTotals))
+        Assert.Equal(30, days.Tables(0).Rows.Count)
+        Assert.Equal(20D, CDec(days.Tables(0).Rows(2)("TotalPaid")))
+    End Sub
+
 End Class
