@@ -76,4 +76,20 @@ Public Class FinancialManagerTests
         Assert.Equal(25D, found(1).TransactionAmount)
     End Sub
 
+    <Fact>
+    Public Sub ABankExceptionPostedToTheBenefitItNamesPaysThatBenefitAndGoesToTheHistory()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID) VALUES (3, '00000077')")
+        helper.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, CREATEDTTM) VALUES (31, 3, '00012345', '2024-04-01')")
+        helper.ExecuteNonQuery("INSERT INTO BANKEXCEPTIONS (LOGID, SERIALNO, PAIDDATE, PAIDAMT, PRESENTMENTAMT, PROGRAMCODE) VALUES (5, '00099999', '2024-04-05', 23.40, 23.40, '0')")
+        Dim manager As New FinancialManager()
+        Assert.Equal("00012345", New FinancialManager().GetExceptionResolutions("1234").dtV_ResolveException(0).SERIALNO)
+
+        manager.PostToFoodInstrument("00012345", New FinancialManager().GetBankException(5))
+
+        Assert.Equal(23.4D, CDec(helper.ExecuteScalar("SELECT PAIDAMT FROM FOODINSTRUMENT WHERE SERIALNO = '00012345'")))
+        Assert.Equal(0, CInt(helper.ExecuteScalar("SELECT COUNT(*) FROM BANKEXCEPTIONS")))
+        Assert.Equal("00012345", helper.ExecuteScalar("SELECT SerialNoPostedTo FROM BankExceptionHistory WHERE LOGID = 5"))
+    End Sub
+
 End Class
