@@ -30,7 +30,7 @@ Public Class StartUp
             ' The list includes this process, so more than one entry means another instance is
             ' running. The first one with a window title is brought to the front. Exit Try still
             ' runs Finally and Application.Exit.
-            Dim proc As System.Diagnostics.Process() = System.Diagnostics.Process.GetProcessesByName((System.Diagnostics.Process.GetCurrentProcess.ProcessName))
+            Dim proc As System.Diagnostics.Process() = WIC.Common.Utilities.GetProcessesByName((System.Diagnostics.Process.GetCurrentProcess.ProcessName))
             If UBound(proc) > 0 Then
                 For Each p As System.Diagnostics.Process In proc
                     If p.MainWindowTitle.Trim.Length > 0 Then

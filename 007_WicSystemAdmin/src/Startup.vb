@@ -31,7 +31,7 @@ Public Class Startup
             WIC.Common.modDBHelper.SetSpriritRunMode()
 
             ' check if app is already running
-            Dim pc As Process() = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
+            Dim pc As Process() = WIC.Common.Utilities.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
             ' The process list includes this process, so an upper bound above zero means another
             ' copy is running. That copy is brought forward and this one starts nothing.
             If UBound(pc) > 0 Then

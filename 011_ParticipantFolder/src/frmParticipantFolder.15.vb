@@ -515,7 +515,7 @@ Partial Public Class frmParticipantFolder
 
             ' Every running process with this name is returned, not only ones started from
             ' this session.
-            Dim prcs As Process() = Process.GetProcessesByName("ParticipantList")
+            Dim prcs As Process() = WIC.Common.Utilities.GetProcessesByName("ParticipantList")
 
             If prcs.Length > 0 Then
                 Dim Proc As Process

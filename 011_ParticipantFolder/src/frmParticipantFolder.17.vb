@@ -619,7 +619,7 @@ mParticipant.Child.IsCurrentlyBreastfed AndAlso _
         Me.Cursor = Cursors.WaitCursor
         Try
             ' Get the array of  processes.
-            Dim allParticipantListProcesses As Process() = Process.GetProcessesByName("ParticipantList")
+            Dim allParticipantListProcesses As Process() = WIC.Common.Utilities.GetProcessesByName("ParticipantList")
             If allParticipantListProcesses.Length > 0 Then
                 Dim singleProcess As Process
                 For Each singleProcess In allParticipantListProcesses

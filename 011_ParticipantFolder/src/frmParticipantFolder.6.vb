@@ -350,7 +350,7 @@ Partial Public Class frmParticipantFolder
             Dim prcss As Process
             ' The first ParticipantList process that has a window title supplies the handle. The
             ' list is refreshed even when no process has one.
-            ps = Process.GetProcessesByName("ParticipantList")
+            ps = WIC.Common.Utilities.GetProcessesByName("ParticipantList")
             If ps.Length > 0 Then
                 For Each prcss In ps
                     If prcss.MainWindowTitle.Trim.Length > 0 Then

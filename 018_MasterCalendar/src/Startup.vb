@@ -12,7 +12,7 @@ Public Class Startup
         Try
             'Make sure only one set of the Calendar is running at any time
             WIC.Common.modDBHelper.SetSpriritRunMode()
-            Dim Process() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName)
+            Dim Process() As System.Diagnostics.Process = WIC.Common.Utilities.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName)
             Dim Search As System.Diagnostics.Process = Nothing
             Dim Hwnd As Long = Nothing
             Dim RetVal As Long

@@ -133,7 +133,7 @@ Public Class Startup
 
         ' Copies are matched by process name only, so a renamed copy of the executable is not
         ' detected.
-        Dim processes As Process() = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
+        Dim processes As Process() = WIC.Common.Utilities.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
         Dim i As Long
 
         ' UBound is one less than the count, so this is true only when two or more processes share

@@ -146,9 +146,9 @@ Module Startup
 
                 mSplashScreen.PrimaryProgressUpdate(3, 9, "Searching for WicSessionManager...")
                 Logger.Write("Searching for WicSessionManager...")
-                ' Looks up the process by the name held in the settings, not by the
-                ' SessionManagerClient constant.
-                Dim processList() As Process = Process.GetProcessesByName(Settings.SessionManager)
+                ' Looks up the process by the file name held in the settings, less its ".exe",
+                ' not by the SessionManagerClient constant.
+                Dim processList() As Process = WIC.Common.Utilities.GetProcessesByName(IO.Path.GetFileNameWithoutExtension(Settings.SessionManager))
                 If processList.Length = 0 Then
                     ' session manager is not running start it
 
@@ -473,7 +473,7 @@ Module Startup
         Dim currentProcess As Process = Process.GetCurrentProcess()
         Dim processList() As Process
         Try
-            processList = Process.GetProcessesByName(fileName)
+            processList = WIC.Common.Utilities.GetProcessesByName(fileName)
             If processList.Length > 0 Then
                 processIsNotRunning = True
             End If

@@ -44,7 +44,7 @@ Public Class Startup
         Try
             ' The list includes this process, so more than one entry means another copy is
             ' already running.
-            Dim vAppProcesses() As Process = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
+            Dim vAppProcesses() As Process = WIC.Common.Utilities.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
             Dim vProcess As Process
             Dim vHandle As Long
             Dim vReturn As Long

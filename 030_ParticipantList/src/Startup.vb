@@ -84,7 +84,7 @@ Public Class Startup
 
             End If
 
-            Dim processList As Process() = System.Diagnostics.Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
+            Dim processList As Process() = WIC.Common.Utilities.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
 
             ' GetProcessesByName includes this process, so an upper bound above 0 means at least
             ' one other copy shares the name. If no copy has a window title, hwnd stays 0 and p is

@@ -107,7 +107,7 @@ Partial Public Class frmParticipantList
 
             ' This returns every process with this name on the machine, not only those started
             ' from this list. It returns an empty array when none are running.
-            ParticipantFolders = System.Diagnostics.Process.GetProcessesByName("ParticipantFolder")
+            ParticipantFolders = WIC.Common.Utilities.GetProcessesByName("ParticipantFolder")
             If Not ParticipantFolders Is Nothing Then
                 For Each ParticipantFolder In ParticipantFolders
                     ParticipantFolder.Kill()

@@ -240,7 +240,7 @@ Public Class Startup
     End Sub
     Private Shared Function CheckApplicationInstance() As Integer
         Dim processes As Process()
-        processes = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
+        processes = WIC.Common.Utilities.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
         Return processes.Length
     End Function
     Public Shared Sub Logout()
@@ -281,7 +281,7 @@ Public Class Startup
 
         For Each executableFile As String In fileNames
             Dim currentProcess As Process = Process.GetCurrentProcess
-            Dim processes As Process() = Process.GetProcessesByName(executableFile)
+            Dim processes As Process() = WIC.Common.Utilities.GetProcessesByName(executableFile)
             If processes.Length > 0 Then
                 For Each proc As Process In processes
                     If currentProcess.Id <> proc.Id Then proc.Kill()
@@ -296,7 +296,7 @@ Public Class Startup
     End Sub
     Private Shared Sub CloseRunningProcesses(ByVal processName As String)
         Dim currentProcess As Process = Process.GetCurrentProcess
-        Dim processes As Process() = Process.GetProcessesByName(processName)
+        Dim processes As Process() = WIC.Common.Utilities.GetProcessesByName(processName)
         If processes.Length > 0 Then
             For Each proc As Process In processes
                 If currentProcess.Id <> proc.Id Then proc.CloseMainWindow()

@@ -30,7 +30,7 @@ Public Class Startup
             SetSpriritRunMode()
             ' The list includes the current process, so UBound > 0 means at least one other copy
             ' is running.
-            aps = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
+            aps = WIC.Common.Utilities.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
 
             ' Verify whether there is more than one instance of this application
             If UBound(aps) > 0 Then

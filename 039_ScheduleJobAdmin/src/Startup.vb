@@ -23,7 +23,7 @@ Public Class Startup
 
             WIC.Common.modDBHelper.SetSpriritRunMode()
             Dim objProcess() As System.Diagnostics.Process
-            objProcess = System.Diagnostics.Process.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName)
+            objProcess = WIC.Common.Utilities.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName)
 
             Dim objApp As System.Diagnostics.Process
             Dim lWndHwnd As Long

@@ -40,7 +40,7 @@ Public Class StartUp
             End If
 
             ' Check if the Vendor application is already running
-            ProcessArray = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
+            ProcessArray = WIC.Common.Utilities.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
 
             ' The current process is in the list, so an upper bound above 0 means another instance
             ' is running. This one only brings that window forward and ends without logging.

@@ -523,7 +523,7 @@ Partial Public Class frmCertificationGuidedScript
             Dim WindowState As Long
             Dim SetActive As Long
 
-            OpenProcess = Process.GetProcessesByName("ParticipantList")
+            OpenProcess = WIC.Common.Utilities.GetProcessesByName("ParticipantList")
 
             If OpenProcess.Length > 0 Then
                 For Each mProcess As Process In OpenProcess

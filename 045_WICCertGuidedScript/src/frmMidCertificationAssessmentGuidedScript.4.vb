@@ -469,7 +469,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Try
             ' GetProcessesByName takes the name without ".exe", unlike the ParticipantList
             ' constant.
-            Dim processes() As Process = System.Diagnostics.Process.GetProcessesByName("ParticipantList")
+            Dim processes() As Process = WIC.Common.Utilities.GetProcessesByName("ParticipantList")
             Dim lRetVal As Long
 
             If processes.Length() > 0 Then

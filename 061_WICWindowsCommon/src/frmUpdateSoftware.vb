@@ -205,7 +205,7 @@ Public Class frmUpdateSoftware
 
         For Each appName As String In executableNamesArray
             Dim currentProcess As Process = Process.GetCurrentProcess
-            Dim requiredProcessArray As Process() = Process.GetProcessesByName(appName)
+            Dim requiredProcessArray As Process() = WIC.Common.Utilities.GetProcessesByName(appName)
             If requiredProcessArray.Length > 0 Then
                 For Each requiredProcess As Process In requiredProcessArray
                     ' The current process is spared so the loop can finish; it is killed last.
@@ -232,7 +232,7 @@ Public Class frmUpdateSoftware
     ''' <remarks></remarks>
     Private Sub CloseRunningProcesses(ByVal file As String)
         Dim currentProcess As Process = Process.GetCurrentProcess
-        Dim requiredProcessArray As Process() = Process.GetProcessesByName(file)
+        Dim requiredProcessArray As Process() = WIC.Common.Utilities.GetProcessesByName(file)
         If requiredProcessArray.Length > 0 Then
             For Each requiredProcess As Process In requiredProcessArray
                 If currentProcess.Id <> requiredProcess.Id Then

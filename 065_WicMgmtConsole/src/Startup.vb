@@ -30,7 +30,7 @@ Public Class Startup
             modDBHelper.SetSpriritRunMode()
 
             'Check to see if one instance of the application is already running
-            Dim instancePrevious() As Diagnostics.Process = System.Diagnostics.Process.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName)
+            Dim instancePrevious() As Diagnostics.Process = WIC.Common.Utilities.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName)
             ' GetProcessesByName includes this process, so an upper bound above zero means at
             ' least one other copy is running.
             If UBound(instancePrevious) > 0 Then

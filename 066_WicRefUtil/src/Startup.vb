@@ -21,7 +21,7 @@ Public Class Startup
         Try
             WIC.Common.modDBHelper.SetSpriritRunMode()
 
-            Dim systemProcesses As Process() = Process.GetProcessesByName( _
+            Dim systemProcesses As Process() = WIC.Common.Utilities.GetProcessesByName( _
                     System.Diagnostics.Process.GetCurrentProcess().ProcessName)
             Dim handle As Long
             Dim rc As Long

@@ -737,7 +737,7 @@ Public Class Form
     End Sub
 
     Private Sub CloseProcessWindowsByName(ByVal ProcessName As String)
-        Dim processes As Process() = Process.GetProcessesByName(ProcessName)
+        Dim processes As Process() = WIC.Common.Utilities.GetProcessesByName(ProcessName)
         For Each proc As Process In processes
             If proc.Handle <> Me.Handle Then
                 proc.CloseMainWindow()
@@ -746,7 +746,7 @@ Public Class Form
     End Sub
 
     Private Sub KillProcessesByName(ByVal ProcessName As String)
-        Dim processes As Process() = Process.GetProcessesByName(ProcessName)
+        Dim processes As Process() = WIC.Common.Utilities.GetProcessesByName(ProcessName)
         For Each proc As Process In processes
             If proc.Handle <> Me.Handle Then
                 proc.Kill()

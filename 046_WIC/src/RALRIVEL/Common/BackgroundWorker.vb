@@ -70,7 +70,7 @@ Namespace WIC.Common
 			Dim myProcess() As System.Diagnostics.Process
 
 			'Use the get processes by name to get all instace of the program you want to close
-			myProcess = System.Diagnostics.Process.GetProcessesByName(sProcessName)
+			myProcess = WIC.Common.Utilities.GetProcessesByName(sProcessName)
             Dim x As Process
             For Each x In myProcess
                 x.Kill()

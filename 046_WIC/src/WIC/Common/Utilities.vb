@@ -278,13 +278,15 @@ Namespace WIC.Common
         End Function
 
         ''' <summary>
-        ''' Ends the signed-on session of this process: the thread's staff member is replaced by an
-        ''' anonymous principal and read-only mode is cleared.
+        ''' Ends the signed-on session: the thread's staff member is replaced by an anonymous principal,
+        ''' read-only mode is cleared, and the session manager is started with "logoff", which closes
+        ''' the programs of the session (every program of this folder).
         ''' </summary>
         Public Shared Sub Logout()
             Dim anonymous As New System.Security.Principal.GenericPrincipal(New System.Security.Principal.GenericIdentity(String.Empty), New String() {})
             System.Threading.Thread.CurrentPrincipal = anonymous
             mIsReadOnlyMode = False
+            Process.Start(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, SessionSettings.Load().SessionManager), "logoff")
         End Sub
 
         ''' <summary>The user recorded in ModifyUserID columns: the signed-on staff member.</summary>
