@@ -17,8 +17,6 @@ Public Class AppointmentBookingJobTests
     Public Sub AMemberBookedAtADateAndTimeIsFoundScheduledThenAndNotAtAnotherTime()
         AddHousehold("10000002")
         AddMember("20000002", "10000002", "Dana", Today.AddYears(-3), "C")
-        Exec("INSERT INTO APPOINTMENTTYPE (APPOINTMENTTYPEID, AGENCYID, DESCRIPTION, SHORTDESCRIPTION) VALUES (1, '010', 'Certification', 'CERT')")
-        Exec("INSERT INTO APPOINTMENTRESOURCE (APPOINTMENTRESOURCEID, AGENCYID, NAME, RESOURCELEVEL, APPOINTMENTSVIEWABLE, ACTIVE, SortOrder) VALUES (1, '010', 'Nurse', 'C', 'Y', 'Y', 1)")
         Dim calendar = Instance.CalendarServicesAgent()
         Dim appointment As New WIC.Calendar.Appointment
         appointment.AgencyId = "010" : appointment.ClinicId = "011" : appointment.AppointmentTypeId = 1 : appointment.ResourceId = 1 : appointment.ResourceColumn = 1

@@ -28,9 +28,6 @@ Public Class AppointmentSchedulingTests
     <Fact>
     Public Sub ANewAppointmentTakesTheFirstColumnItDoesNotOverlapOrOpensTheNext()
         Dim helper = mServer.NewHelper()
-        helper.ExecuteNonQuery("INSERT INTO APPOINTMENTTYPE (APPOINTMENTTYPEID, DESCRIPTION) VALUES (1, 'Certification')")
-        helper.ExecuteNonQuery("INSERT INTO APPOINTMENTRESOURCE (APPOINTMENTRESOURCEID, NAME) VALUES (1, 'Nurse')")
-        helper.ExecuteNonQuery("INSERT INTO WICSTATUS (WICSTATUS, DESCRIPTION) VALUES ('C', 'Child')")
         helper.ExecuteNonQuery("INSERT INTO HOUSEHOLD (HOUSEHOLDID) VALUES ('20000001')")
         helper.ExecuteNonQuery("INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, WICSTATUS, LASTNAME, FIRSTNAME) VALUES ('10000001', '20000001', 'C', 'Lee', 'Ann')")
         AddAppointment(1, "0900", 30, 1)

@@ -40,7 +40,6 @@ Public Class CorrectBenefitsJobTests
         Dim monthEnd As Date = New Date(Today.Year, Today.Month, 1).AddMonths(1).AddDays(-1)
         AddHousehold("10000001")
         AddMember("20000001", "10000001", "Ann", Today.AddYears(-30), "P")
-        Exec("INSERT INTO FOODDISTRIBUTIONITEM (DISTRIBUTIONITEMID, DESCRIPTION, ACTIVE, BASEFOODCATEGORYID, FOODCATEGORYCD, FOODSUBCATEGORYCD, EBTCATSUBCATUNITCONVERSION, AllowDirectShip, CREATEUSERID, CREATEDTTM) VALUES (201, 'Milk, 1 gallon', 'Y', '1', '01', '000', 1, 'N', 'setup', '2020-01-01')")
         Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE, FIRSTUSEDATE, LASTUSEDATE, MAILED, CREATEUSERID, CREATEDTTM) VALUES (1, '20000001', '010', '011', 'P', '{0:yyyy-MM-dd}', '{0:yyyyMM}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', 'N', 'setup', '{0:yyyy-MM-dd}')", Today, monthEnd)
         For serial = 1 To 2
             Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, DELIVERYSYSTEMTYPE, SERIALNO, EXPIRATIONDATE, CREATEUSERID, CREATEDTTM) VALUES ({0}, 1, 'C', '{0}', '{1:yyyy-MM-dd}', 'setup', '{2:yyyy-MM-dd}')", serial, monthEnd, Today)

@@ -34,7 +34,6 @@ Public Class DefaultPrescriptionTests
     <Fact>
     Public Sub EachWicStatusTakesItsOwnDefaultPackageRuleAndAnEmptyRuleIsAWarning()
         Dim helper = mServer.NewHelper()
-        helper.ExecuteNonQuery("INSERT INTO WICSTATUS (WICSTATUS, Description) VALUES ('P', 'Pregnant')")
         For Each rule In {"BF|11", "CHILD|12", "INFANT|13", "NONBF|14", "PREGNANT|"}
             Dim parts = rule.Split("|"c)
             helper.ExecuteNonQuery(String.Format("UPDATE STATEBUSINESSRULES SET VALUE = '{1}' WHERE CATEGORYID = 'DEFAULT_FOOD_PKG_{0}'", parts(0), parts(1)))

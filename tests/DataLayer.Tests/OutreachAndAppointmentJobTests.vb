@@ -64,9 +64,6 @@ Public Class MissedAppointmentJobTests
     Public Sub APastAppointmentNotKeptIsMissedUntilMarkedKept()
         AddHousehold("10000001")
         AddMember("20000001", "10000001", "Cody", Today.AddYears(-2), "C")
-        Exec("INSERT INTO WICSTATUS (WICSTATUS, DESCRIPTION) VALUES ('C', 'Child')")
-        Exec("INSERT INTO APPOINTMENTTYPE (APPOINTMENTTYPEID, AGENCYID, DESCRIPTION, SHORTDESCRIPTION) VALUES (1, '010', 'Certification', 'CERT')")
-        Exec("INSERT INTO APPOINTMENTRESOURCE (APPOINTMENTRESOURCEID, AGENCYID, NAME, RESOURCELEVEL, APPOINTMENTSVIEWABLE, ACTIVE, SortOrder) VALUES (1, '010', 'Nurse', 'C', 'Y', 'Y', 1)")
         Dim calendar = Instance.CalendarServicesAgent()
         Dim appointment As New WIC.Calendar.Appointment
         appointment.AgencyId = "010" : appointment.ClinicId = "011" : appointment.AppointmentTypeId = 1 : appointment.ResourceId = 1 : appointment.ResourceColumn = 1

@@ -36,7 +36,7 @@ Public Class ParticipantListJobTests
         ' Another Maria Lopez (born a year earlier) and a Lopez of another name, in other households of the clinic.
         AddMember("90000001", "90000001", "Lopez", "Maria", "05/01/2023", "C")
         AddMember("90000002", "90000002", "Lopez", "Rosa", "03/15/2024", "I")
-        Dim dob As New Date(2024, 3, 15)
+        Dim dob As Date = Today.AddMonths(-3)
         Dim household As New Household()
         household.Address = "5 Elm Street" : household.CountyCode = "001" : household.LocalMunicipalityCode = "01" : household.LegalMunicipalityCode = "01"
         household.State = "ZZ" : household.Zip = "99002" : household.MailAddress = "5 Elm Street" : household.MailCity = "Capital City" : household.MailState = "ZZ" : household.MailZip = "99002"
