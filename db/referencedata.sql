@@ -402,13 +402,13 @@ INSERT OR IGNORE INTO FEATURE (FEATUREID, DESCRIPTION, FEATUREGROUP) VALUES (892
 -- PERMISSION, ROLEPERMISSION: full access (4) to each of them, held by the clinic role (1), so its users reach every job.
 INSERT INTO PERMISSION (PERMISSIONID, ACCESSLEVELID, FEATUREID) SELECT 10000 + FEATUREID, 4, FEATUREID FROM FEATURE;
 INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) SELECT PERMISSIONID, 1 FROM PERMISSION WHERE PERMISSIONID >= 10000;
--- Role, ROLEPERMISSION, USERPROFILE, USERLOCATIONROLE: a clinic aide (aide1, password Clinic123!) whose role holds the clinic
+-- Role, ROLEPERMISSION, USERPROFILE, USERLOCATIONROLE: a clinic aide (aide01, password Clinic123!) whose role holds the clinic
 -- application only, so a function such as Create New Household answers that the user has no permission.
 INSERT INTO Role (RoleID, RoleName, DESCRIPTION) VALUES (2, 'Clinic Aide', 'Runs the clinic application without its functions');
 INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (1, 2);
-INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('aide1', 'NIWKYCedHPpj4WC8fRE+UA==', 'Ada', 'Aide', 'C', '2099-12-31', 'N', 'C', '2024-01-01', 'N', 'N', 'N', 'N');
-INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 2, 'aide1');
-INSERT INTO V_STAFFINGASSIGNMENTS (USERID, LOCATIONID, CLINICNAME, ROLEID, ROLENAME) VALUES ('aide1', 2, 'Central Clinic', 2, 'Clinic Aide');
+INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('aide01', 'NIWKYCedHPpj4WC8fRE+UA==', 'Ada', 'Aide', 'C', '2099-12-31', 'N', 'C', '2024-01-01', 'N', 'N', 'N', 'N');
+INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 2, 'aide01');
+INSERT INTO V_STAFFINGASSIGNMENTS (USERID, LOCATIONID, CLINICNAME, ROLEID, ROLENAME) VALUES ('aide01', 2, 'Central Clinic', 2, 'Clinic Aide');
 
 -- Password, lockout and session rules.
 INSERT INTO SecuritySettings (SecuritySettingsID, PwdMinimumLength, PwdExpiresAfterDays, PwdCannotReuseLast, PwdFormatUpper, PwdFormatLower, PwdFormatNumeric, PwdFormatSpecialCharacters, PwdDictionaryCheck, PwdDefaultType, PwdResetValue, LockoutAfterAttempts, LockoutMinutes, UserSessionTimeoutMinutes) VALUES (1, 8, 90, 5, 'Y', 'Y', 'Y', 'N', 'N', 'G', 'Reset2024!', 3, 15, 30);
