@@ -10,7 +10,8 @@ CREATE TABLE SEQNUMBERS (
     LASTNUMBERUSED int NOT NULL DEFAULT 0
 );
 
--- Address (046 WIC/Common/Mapping/AddressMapping.vb); AddressID comes from GetNextValue 'Address'.
+-- Address (046 WIC/Common/Mapping/AddressMapping.vb; its county and municipality from 022 SystemManager.SaveAddress);
+-- AddressID comes from GetNextValue 'Address'.
 CREATE TABLE Address (
     AddressID int NOT NULL PRIMARY KEY,
     Address1 varchar(50) NULL,
@@ -18,6 +19,8 @@ CREATE TABLE Address (
     City varchar(30) NULL,
     StateCd varchar(2) NULL,
     ZIPCode varchar(9) NULL,
+    LegalMunicipalityID varchar(4) NULL,
+    CountyCd varchar(3) NULL,
     CreateUserID varchar(20) NULL,
     CreateDtTm datetime NULL,
     ModifyUserID varchar(20) NULL,
@@ -9746,34 +9749,25 @@ CREATE TABLE V_UNVOIDED_FOOD_INSTRUMENTS (
     MODIFYDTTM datetime NULL
 );
 
--- V_VENDORLIST (a view in the product; a table here): Mapping/VendorListItemMapping.vb
-CREATE TABLE V_VENDORLIST (
-    VENDORID varchar(6) NULL,
-    CORPORATEPARENTID int NULL,
-    PEERGROUP int NULL,
-    TRADENAME varchar(50) NULL,
-    PHYSICALADDRESS varchar(50) NULL,
-    PHYSICALCITY varchar(30) NULL,
-    CITY varchar(30) NULL,
-    PHYSICALZIPCODE varchar(9) NULL,
-    COUNTYCD varchar(3) NULL,
-    MUNICIPALITY varchar(4) NULL,
-    FSAUTHORIZATIONNUMBER varchar(15) NULL,
-    CURRENTSTATUS varchar(1) NULL,
-    STAMPNUMBER varchar(7) NULL,
-    NAME varchar(30) NULL,
-    STATUS varchar(135) NULL,
-    STORETYPEID int NULL,
-    EMAILADDRESS varchar(100) NULL,
-    FAXNBR varchar(10) NULL,
-    PEERGROUPDESCRIPTION varchar(50) NULL,
-    CORPORATEPARENTNAME varchar(50) NULL,
-    PHYSICALSTATECD varchar(2) NULL,
-    MAILINGADDRESS varchar(50) NULL,
-    MAILINGCITY varchar(30) NULL,
-    MAILINGSTATECD varchar(2) NULL,
-    MAILINGZIPCODE varchar(9) NULL
-);
+-- V_VENDORLIST (059 Mapping/VendorListItemMapping.vb; VendorList's search, uspVendorSearch): each vendor with its
+-- physical (Phys) and mailing (Mail) address (AddressCrossRef of table VENDOR), its county's name (NAME), the
+-- description of its status (dictionary STATUS), its peer group's and its corporate parent's names.
+CREATE VIEW V_VENDORLIST AS
+SELECT v.VENDORID, v.CORPORATEPARENTID, v.PEERGROUP, v.TRADENAME, pa.Address1 AS PHYSICALADDRESS, pa.City AS PHYSICALCITY,
+       pa.City AS CITY, pa.ZIPCode AS PHYSICALZIPCODE, COALESCE(pa.CountyCd, v.HEALTHCOUNTYCD) AS COUNTYCD,
+       pa.LegalMunicipalityID AS MUNICIPALITY, v.FSAUTHORIZATIONNUMBER, v.CURRENTSTATUS, v.STAMPNUMBER, co.NAME,
+       st.DESCRIPTION AS STATUS, v.STORETYPEID, v.EMAILADDRESS, v.FAXNBR, pg.DESCRIPTION AS PEERGROUPDESCRIPTION,
+       cp.NAME AS CORPORATEPARENTNAME, pa.StateCd AS PHYSICALSTATECD, ma.Address1 AS MAILINGADDRESS, ma.City AS MAILINGCITY,
+       ma.StateCd AS MAILINGSTATECD, ma.ZIPCode AS MAILINGZIPCODE
+FROM VENDOR v
+LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = v.VENDORID AND px.AddressType = 'Phys'
+LEFT JOIN Address pa ON pa.AddressID = px.AddressID
+LEFT JOIN AddressCrossRef mx ON mx.TableName = 'VENDOR' AND mx.TableKey = v.VENDORID AND mx.AddressType = 'Mail'
+LEFT JOIN Address ma ON ma.AddressID = mx.AddressID
+LEFT JOIN COUNTY co ON co.COUNTYCD = COALESCE(pa.CountyCd, v.HEALTHCOUNTYCD)
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'STATUS' AND st.EXTERNALID = v.CURRENTSTATUS
+LEFT JOIN PEERGROUP pg ON pg.PEERGROUP = v.PEERGROUP
+LEFT JOIN CORPORATEPARENT cp ON cp.CORPORATEPARENTID = v.CORPORATEPARENTID;
 
 -- V_VENDORLISTING (a view in the product; a table here): Mapping/VendorListingMapping.vb
 CREATE TABLE V_VENDORLISTING (
@@ -10050,21 +10044,18 @@ CREATE TABLE V_VENDOR_RANKING_BY_CHECKS_REDEEMED (
     AMOUNTOFFIREDEEMED decimal(18,2) NULL
 );
 
--- V_VENDOR_TRAINING_LISTITEMS (a view in the product; a table here): Mapping/VendorTrainingListItemMapping.vb
-CREATE TABLE V_VENDOR_TRAINING_LISTITEMS (
-    VendorId varchar(6) NULL,
-    TradeName varchar(50) NULL,
-    PhysicalAddress1 varchar(50) NULL,
-    PhysicalAddress2 varchar(50) NULL,
-    StoreType int NULL,
-    PeerGroup int NULL,
-    Status varchar(1) NULL,
-    County varchar(3) NULL,
-    City varchar(30) NULL,
-    ZipCode varchar(9) NULL,
-    AgencyId varchar(3) NULL,
-    StateCode varchar(2) NULL
-);
+-- V_VENDOR_TRAINING_LISTITEMS (059 Mapping/VendorTrainingListItemMapping.vb; the vendors a training is scheduled
+-- for, uspVendorSearch): each vendor with its physical address (Phys), store type, peer group, status code, county
+-- and primary agency (VENDORLAASSOCIATION).
+CREATE VIEW V_VENDOR_TRAINING_LISTITEMS AS
+SELECT v.VENDORID AS VendorId, v.TRADENAME AS TradeName, pa.Address1 AS PhysicalAddress1, pa.Address2 AS PhysicalAddress2,
+       v.STORETYPEID AS StoreType, v.PEERGROUP AS PeerGroup, v.CURRENTSTATUS AS Status,
+       COALESCE(pa.CountyCd, v.HEALTHCOUNTYCD) AS County, pa.City AS City, pa.ZIPCode AS ZipCode,
+       (SELECT MIN(la.AGENCYID) FROM VENDORLAASSOCIATION la WHERE la.VENDORID = v.VENDORID AND la.PRIMARYAGENCY = 'Y') AS AgencyId,
+       pa.StateCd AS StateCode
+FROM VENDOR v
+LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = v.VENDORID AND px.AddressType = 'Phys'
+LEFT JOIN Address pa ON pa.AddressID = px.AddressID;
 
 -- V_VENDOR_TRAINING_SCHEDULED_ITEMS (a view in the product; a table here): Mapping/TrainingScheduledListItemMapping.vb
 CREATE TABLE V_VENDOR_TRAINING_SCHEDULED_ITEMS (

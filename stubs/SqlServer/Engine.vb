@@ -207,7 +207,8 @@ Friend Class Engine
                     Query(s, sc, kw)
                 End If
             Case Else
-                Query(s, sc, kw)
+                ' A batch may call a procedure by its name alone, without EXEC.
+                If ProcedureFile(kw) IsNot Nothing Then ExecStatement(s, sc) Else Query(s, sc, kw)
         End Select
     End Sub
 
@@ -548,10 +549,15 @@ Friend Class Engine
     ''' Runs db/procedures/&lt;name&gt;.sql. Its line "-- Parameters: @a [type], @b [type] OUTPUT" names the
     ''' parameters in order; arguments bind by name, else by position. Output values go back into the arguments.
     ''' </summary>
-    Public Function CallProcedure(ByVal name As String, ByVal args As List(Of ProcArg)) As Integer
+    ''' <summary>db/procedures/&lt;name&gt;.sql, or Nothing when there is none.</summary>
+    Private Function ProcedureFile(ByVal name As String) As String
         Dim dir As String = Path.Combine(Program.DbFolder, "procedures")
-        Dim file As String = Nothing
-        If Directory.Exists(dir) Then file = Directory.GetFiles(dir, "*.sql").FirstOrDefault(Function(f) Path.GetFileNameWithoutExtension(f).Equals(name, StringComparison.OrdinalIgnoreCase))
+        If Not Directory.Exists(dir) Then Return Nothing
+        Return Directory.GetFiles(dir, "*.sql").FirstOrDefault(Function(f) Path.GetFileNameWithoutExtension(f).Equals(name, StringComparison.OrdinalIgnoreCase))
+    End Function
+
+    Public Function CallProcedure(ByVal name As String, ByVal args As List(Of ProcArg)) As Integer
+        Dim file As String = ProcedureFile(name)
         If file Is Nothing Then Throw New SqlError(2812, "Could not find stored procedure '" & name & "'.")
         Dim text As String = System.IO.File.ReadAllText(file)
         Dim ps As New Scope With {.InProc = True}

@@ -56,6 +56,11 @@ Namespace DataAccess
         End Sub
 
 
+        ''' <summary>The attribute equal to the value, as the managers write it: New Filter("VendorId", vendorId).</summary>
+        Public Sub New(ByVal Attribute As String, ByVal Value As Object)
+            Me.New(Attribute, OperatorType.Equal, Value)
+        End Sub
+
         Public Sub New(ByVal Attribute As String, ByVal [Operator] As OperatorType)
             InitObject()
             Me.Attribute = Attribute
