@@ -435,8 +435,13 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
             RaiseEvent MouseEnterElement(Me, New UIElementEventArgs(New UIElement(Me, Me, Nothing)))
         End Sub
 
+        Private mValueText As String = ""
+
+        ''' <summary>ValueChanged follows the value: a new mask over no input leaves it as it was.</summary>
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
+            If Text = mValueText Then Return
+            mValueText = Text
             RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Sub
 
