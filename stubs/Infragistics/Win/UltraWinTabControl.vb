@@ -74,6 +74,13 @@ Namespace Infragistics.Win.UltraWinTabControl
         Inherits TabPage
 
         Public Property Tab() As UltraTab
+
+        ''' <summary>A page shown for the first time has made its controls: its tab control announces it then.</summary>
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            Dim owner As UltraTabControl = TryCast(Parent, UltraTabControl)
+            If owner IsNot Nothing AndAlso Created Then owner.RaiseIfChanged()
+        End Sub
     End Class
 
     ''' <summary>The page the designer keeps for controls shared by all tabs; not shown as a tab.</summary>
@@ -415,7 +422,15 @@ Namespace Infragistics.Win.UltraWinTabControl
             If Not mSyncing Then RaiseIfChanged()
         End Sub
 
-        Private Sub RaiseIfChanged()
+        ''' <summary>The tab selected when the control is made is announced once its page's controls are made too
+        ''' (Windows Forms makes a control's children before the control; Mono shows the page after).</summary>
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            If MyBase.SelectedTab Is Nothing OrElse MyBase.SelectedTab.Created Then RaiseIfChanged()
+        End Sub
+
+        Friend Sub RaiseIfChanged()
+            If Not Created Then Return
             Dim t As UltraTab = SelectedTab
             If t Is mLastTab Then Return
             Dim previous As UltraTab = mLastTab
