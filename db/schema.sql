@@ -8931,6 +8931,27 @@ CREATE TABLE VENDOR (
     PRIMARY KEY (VENDORID)
 );
 
+-- VendorAlert, VendorAlertType (059 VendorAlertDataManager, the alerts of 013's windows): a vendor's alerts, each of
+-- a type (1 vendor only, 2 corporate, 3 violation), shown from its active date on unless hidden.
+CREATE TABLE VendorAlert (
+    VendorAlertID int IDENTITY(1,1) NOT NULL,
+    ActiveDate datetime NULL,
+    AlertType int NULL,
+    IsHidden varchar(1) NULL,
+    Description varchar(500) NULL,
+    VendorID varchar(6) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDttm datetime NULL
+);
+
+CREATE TABLE VendorAlertType (
+    VendorAlertTypeID int NOT NULL,
+    Description varchar(50) NULL,
+    PRIMARY KEY (VendorAlertTypeID)
+);
+
 -- VENDORCIVILMONEYPENALTY: Mapping/CivilMoneyPenaltyMapping.vb
 CREATE TABLE VENDORCIVILMONEYPENALTY (
     CIVILMONEYPENALTYID int NOT NULL,

@@ -310,6 +310,7 @@ Friend Class Engine
         If TypeOf v Is Date Then Return SqlFunctions.FormatDate(CDate(v))
         If TypeOf v Is Boolean Then Return If(CBool(v), 1L, 0L)
         If TypeOf v Is Guid Then Return v.ToString().ToUpperInvariant()
+        If TypeOf v Is String Then Return TSql.NormalizeDateText(CStr(v))
         If TypeOf v Is Decimal Then
             Dim d As Decimal = CDec(v)
             If d = Decimal.Truncate(d) AndAlso Math.Abs(d) < 9.0E+18D Then Return CLng(d)

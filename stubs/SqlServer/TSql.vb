@@ -956,6 +956,12 @@ Friend Module TSql
     Private ReadOnly DateLiteral As New System.Text.RegularExpressions.Regex(
         "^'(\d{1,2}/\d{1,2}/\d{4}( \d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?( ?[AaPp][Mm])?)?|\d{4}-\d{2}-\d{2}([ T]\d{2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?)'$")
 
+    ''' <summary>A date that the code sends as a text parameter, brought to that form as a literal is.</summary>
+    Public Function NormalizeDateText(ByVal s As String) As String
+        Dim q As String = NormalizeDateLiteral("'" & s & "'")
+        Return q.Substring(1, q.Length - 2)
+    End Function
+
     Private Function NormalizeDateLiteral(ByVal s As String) As String
         If s.Length < 10 OrElse s.Length > 30 OrElse Not DateLiteral.IsMatch(s) Then Return s
         Dim d As Date

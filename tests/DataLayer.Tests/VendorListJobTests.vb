@@ -34,4 +34,25 @@ Public Class VendorListJobTests
         Assert.Equal("Main Street Market", Assert.Single(byOwner).TradeName)
     End Sub
 
+    ''' <summary>
+    ''' V4: alerts added through 013's Alert (as its editor saves them) are all listed for the vendor; only the one
+    ''' active today or earlier is shown when the folder opens, and a removed one is gone.
+    ''' </summary>
+    <Fact>
+    Public Sub AVendorsAlertIsShownFromItsActiveDate()
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('000211', 'Alert Grocery', '3')")
+        Threading.Thread.CurrentPrincipal = New Security.Principal.GenericPrincipal(New Security.Principal.GenericIdentity("clinic1"), Nothing)
+        Dim due As New VendorAlerts.Alert.Data("000211") With {.ActiveDate = Date.Today.AddDays(-1).ToString("MM/dd/yyyy"), .AlertType = 1, .IsHidden = "N", .Description = "Check the scale"}
+        Dim later As New VendorAlerts.Alert.Data("000211") With {.ActiveDate = Date.Today.AddDays(5).ToString("MM/dd/yyyy"), .AlertType = 1, .IsHidden = "N", .Description = "Renewal visit"}
+        due.AlertID = VendorAlerts.Alert.Add(due)
+        later.AlertID = VendorAlerts.Alert.Add(later)
+
+        Dim shown = VendorAlerts.Alert.GetOverdueAlertData("000211", Nothing)
+        VendorAlerts.Alert.Remove(later)
+
+        Assert.Equal("Check the scale", shown.Rows(0)("Description"))
+        Assert.Equal(1, shown.Rows.Count)
+        Assert.Equal(1, VendorAlerts.Alert.GetAlertData("000211").Rows.Count)
+    End Sub
+
 End Class
