@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
-# Starts a clinic workstation: the SQL Server stand-in, then WicApploader, which starts WicSessionManager (the
-# login, then the tray) and the requested program, offline against the stand-in's database.
-# Usage: ./start.sh [program.exe]   (default ParticipantList.exe, the clinic program)
+# Starts a workstation: the SQL Server stand-in and the central web services stand-in, then WicApploader, which starts
+# WicSessionManager (the login, then the tray) and the requested program. A clinic works offline against its local
+# database; a state office (mode "state") works online through the web services on the central database.
+# Usage: ./start.sh [program.exe [mode]]   (default ParticipantList.exe clinic; e.g. ./start.sh VendorList.exe state)
 set -euo pipefail
 cd "$(dirname "$0")"
 
@@ -13,7 +14,7 @@ if [ ${#need[@]} -gt 0 ]; then
     apt-get update -qq
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
 fi
-[ -f bin/WicApploader.exe ] && [ -f bin/WicSessionManager.exe ] || dotnet build WIC.slnx -nologo -v:q -clp:ErrorsOnly
+[ -f bin/WicApploader.exe ] && [ -f bin/WicSessionManager.exe ] && [ -f bin/WicServicesStandIn.exe ] || dotnet build WIC.slnx -nologo -v:q -clp:ErrorsOnly
 
 # The workstation's settings, as shipped: offline, the local database on the stand-in.
 cp config/SessionSettings.xml config/LocalDB bin/
@@ -25,11 +26,13 @@ cd bin
 
 mono SqlServerStandIn.exe > SqlServerStandIn.log 2>&1 &
 server=$!
-trap 'kill $server 2>/dev/null' EXIT
-for _ in $(seq 50); do grep -q listening SqlServerStandIn.log && break; sleep 0.2; done
+mono WicServicesStandIn.exe > WicServicesStandIn.log 2>&1 &
+services=$!
+trap 'kill $server $services 2>/dev/null' EXIT
+for _ in $(seq 50); do grep -q listening SqlServerStandIn.log && grep -q listening WicServicesStandIn.log && break; sleep 0.2; done
 
 # WicApploader ends once it has started the program; the session manager stays in the tray until log-off.
-run="mono WicApploader.exe ${1:-ParticipantList.exe} clinic; while pgrep -f '[W]icSessionManager[.]exe' >/dev/null; do sleep 1; done"
+run="mono WicApploader.exe ${1:-ParticipantList.exe} ${2:-clinic}; while pgrep -f '[W]icSessionManager[.]exe' >/dev/null; do sleep 1; done"
 if [ -n "${DISPLAY:-}" ]; then
     bash -c "$run"
 else

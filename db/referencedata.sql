@@ -46,6 +46,10 @@ INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (3, 1);
 -- The user, with the role at the clinic and at the state office.
 INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('clinic1', 'NIWKYCedHPpj4WC8fRE+UA==', 'Clara', 'Clinic', 'C', '2099-12-31', 'N', 'C', '2024-01-01', 'N', 'N', 'N', 'N');
 
+-- The account the session manager calls the web services with before a user has logged in (031 Startup: the
+-- security settings and the profile of the user who logs in), password "<BATCH_USER_PASSWORD>" as 031 sends it.
+INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('batchuser', 'aPXP0/xzz9m99sxGDMxy/6eyEzCGwxeV', 'Batch', 'User', 'B', '2099-12-31', 'N', 'C', '2024-01-01', 'N', 'N', 'N', 'N');
+
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 1, 'clinic1');
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (1, 1, 'clinic1');
 

@@ -15,6 +15,9 @@ Namespace VendorServices
 
         Inherits WebService2
 
+        ' WicVendor is 059's VendorManager. Where a web method calls it in a form VendorManager does
+        ' not have, its objVendor is late bound (As Object): that call fails at run time, naming it.
+
 #Region "High Cost"
         ''' <summary>
         ''' Each method in this class builds its own WicVendor, so no instance is shared between
@@ -28,12 +31,13 @@ Namespace VendorServices
 
         ''' <summary>
         ''' This method is not a WebMethod, so it is not exposed as a web operation. The XML method
-        ''' above wraps it. phaseEventId is passed to WicVendor as text, without parsing.
+        ''' above wraps it. WicVendor (VendorManager) answers every phase's action dates; phaseEventId
+        ''' is not passed.
         ''' </summary>
-        Public Function GetFAEventActionDates(ByVal phaseEventId As String) As DataSet
+        Public Function GetFAEventActionDates(ByVal phaseEventId As String) As FAEventActionDateListItems
 
             Dim objVendor As WicVendor = New WicVendor()
-            Dim ds As DataSet = objVendor.GetFaEventActionDates(phaseEventId)
+            Dim ds As FAEventActionDateListItems = objVendor.GetFaEventActionDates()
             Return ds
 
         End Function
@@ -55,14 +59,13 @@ Namespace VendorServices
 
         End Function
         ''' <summary>
-        ''' Only Tables(0) is serialized, using DataTableToXML. Any further tables in the DataSet
-        ''' are dropped, and a DataSet with no tables makes the Tables(0) lookup throw.
+        ''' The corporate parents as one table (a column per property), serialized with DataTableToXML.
         ''' </summary>
         <WebMethod(enableSession:=True)> _
             Public Function GetCorporateParentsDataTableXML() As String
 
             Dim objVendor As WicVendor = New WicVendor()
-            Return DataTableToXML(objVendor.GetCorporateParents.Tables(0))
+            Return DataTableToXML(WIC.Common.ObjectTranslator.toDataTable(objVendor.GetCorporateParents, GetType(CorporateParents), GetType(CorporateParent)))
 
         End Function
         ''' <summary>
@@ -85,20 +88,20 @@ Namespace VendorServices
 
         End Function
         ''' <summary>
-        ''' Here the caller supplies agencyId, unlike the methods that read it from the session.
+        ''' WicVendor (VendorManager) answers the fiscal years of every agency; agencyId is not passed.
         ''' </summary>
         <WebMethod(enableSession:=True)> _
             Public Function GetHighRiskFiscalYearsXML(ByVal agencyId As Integer) As String
 
             Dim objVendor As WicVendor = New WicVendor()
-            Return DataSetToXml(objVendor.GetHighRiskFiscalYears(agencyId))
+            Return DataSetToXml(objVendor.GetHighRiskFiscalYears())
 
 
         End Function
         <WebMethod(enableSession:=True)> _
             Public Function GetTipVendorInvestigationXML(ByVal highRiskVendorInvestigationId As String) As String
 
-            Dim objVendor As WicVendor = New WicVendor()
+            Dim objVendor As Object = New WicVendor()
             Return DataSetToXml(objVendor.GetTipVendorInvestigation(highRiskVendorInvestigationId))
 
 
@@ -140,7 +143,7 @@ Namespace VendorServices
         <WebMethod(enableSession:=True)> _
             Public Function GetHighRiskValuesXML(ByVal highRiskVendorInvestigationId As Integer) As String
 
-            Dim objVendor As WicVendor = New WicVendor()
+            Dim objVendor As Object = New WicVendor()
             Return DataSetToXml(objVendor.GetHighRiskPopulationValues(highRiskVendorInvestigationId))
 
 
@@ -173,7 +176,7 @@ Namespace VendorServices
                        ByVal buyDate As Date, ByVal productType As String, ByVal buyUnit As String, ByVal buyStore As String, _
                        ByVal typeOfBuy As String, ByVal figuredByVendorInd As Boolean) As String
 
-            Dim objVendor As WicVendor = New WicVendor()
+            Dim objVendor As Object = New WicVendor()
             Dim dt As DataTable
             dt = objVendor.SaveEducationalBuyFollowup(followupId, vendorEventId, buyDate, productType, buyUnit, buyStore, _
                                                        typeOfBuy, figuredByVendorInd)
@@ -183,7 +186,7 @@ Namespace VendorServices
         <WebMethod(enableSession:=True)> _
         Public Function SaveEducationalBuyEventXML(ByVal eventId As Integer) As String
 
-            Dim objVendor As WicVendor = New WicVendor()
+            Dim objVendor As Object = New WicVendor()
             ' The value from SaveEducationalBuyEvent is returned as it comes back, with no
             ' DataSetToXml step.
             Return objVendor.SaveEducationalBuyEvent(eventId)
@@ -201,7 +204,7 @@ Namespace VendorServices
             Public Function GetMonitorResourcesByFeatureXML(ByVal agencyId As Integer, ByVal eventTypeId As Integer, _
                                                              ByVal benefitDistributionCode As String) As String
 
-            Dim objVendor As WicVendor = New WicVendor()
+            Dim objVendor As Object = New WicVendor()
             Return DataSetToXml(objVendor.GetMonitorResourcesByFeature(agencyId, eventTypeId, benefitDistributionCode))
 
 
@@ -210,7 +213,7 @@ Namespace VendorServices
             Public Function GetClosingFollowupActivityXML(ByVal eventId As Integer, ByVal eventText As String) As String
 
             Dim objVendor As WicVendor = New WicVendor()
-            Return DataSetToXml(objVendor.GetClosingFollowupActivity(eventId, eventText))
+            Return DataSetToXml(objVendor.GetClosingFollowupActivity())
 
 
         End Function
@@ -220,7 +223,7 @@ Namespace VendorServices
         <WebMethod(enableSession:=True)> _
             Public Function GetRedeemedFoodInstrumentsByVendorXML(ByVal vendorFollowupId As Integer) As String
 
-            Dim objVendor As WicVendor = New WicVendor()
+            Dim objVendor As Object = New WicVendor()
             Return DataSetToXml(objVendor.GetRedeemedFoodInstrumentsByVendor(vendorFollowupId))
 
         End Function
@@ -243,24 +246,24 @@ Namespace VendorServices
         <WebMethod(enableSession:=True)> _
             Public Function GetVendorsXML() As String
 
-            Dim objVendor As WicVendor = New WicVendor()
+            Dim objVendor As Object = New WicVendor()
             Return DataSetToXml(objVendor.GetVendors(SessionManager.AgencyId))
 
         End Function
         <WebMethod(enableSession:=True)> _
           Public Function GetVendorsForComboBoxXML() As String
             Dim objVendor As WicVendor = New WicVendor()
-            ' ActiveVendorsCacheKey takes no argument. The session agency id appears only inside
-            ' the loader text.
+            ' ActiveVendorsCacheKey takes no argument. WicVendor (VendorManager) answers the active
+            ' vendors without an agency.
             Return CacheManager.GetFromCache(Utilities.CacheKeyManager.ActiveVendorsCacheKey(), _
-                                            "DataSetToXML(objVendor.GetVendorsForComboBox(" & SessionManager.AgencyId & "))")
+                                            "DataSetToXML(objVendor.GetVendorsForComboBox())")
         End Function
         <WebMethod(enableSession:=True)> _
             Public Function GetVendorsForComboBoxEnrolledAndTerminatedXML() As String
 
             Dim objVendor As WicVendor = New WicVendor()
-            ' No cache key, always get from database
-            Return DataSetToXml(objVendor.GetVendorsForComboBoxEnrolledAndTerminated(SessionManager.AgencyId))
+            ' No cache key, always get from database. WicVendor (VendorManager) takes no agency.
+            Return DataSetToXml(objVendor.GetVendorsForComboBoxEnrolledAndTerminated())
         End Function
         <WebMethod(enableSession:=True)> _
            Public Function GetFollowupActivityXML(ByVal eventId As Integer) As String
@@ -276,7 +279,7 @@ Namespace VendorServices
         ''' </summary>
         <WebMethod(enableSession:=True)> _
           Public Function DeleteEventFollowupXML(ByVal eventid As Integer, ByVal userId As String) As String
-            Dim objVendor As WicVendor = New WicVendor()
+            Dim objVendor As Object = New WicVendor()
             Return DataSetToXml(objVendor.DeleteEventFollowup(eventid, userId))
 
         End Function
@@ -315,7 +318,7 @@ Namespace VendorServices
         <WebMethod(enableSession:=True)> _
          Public Function GetWholesalersXML() As String
 
-            Dim objVendor As WicVendor = New WicVendor()
+            Dim objVendor As Object = New WicVendor()
             Return DataSetToXml(objVendor.GetWholesalers)
 
         End Function
@@ -395,18 +398,18 @@ Namespace VendorServices
         ''' Passing dummy value 
         ''' </param>
         <WebMethod(enableSession:=True)> _
-        Public Function SaveVendorInfoXML(ByVal vendorInfo As Wic.Vendor.WicVendorInfo, ByVal IsPeerGroup As Boolean, ByVal CorporateParent As Boolean) As System.String
+        Public Function SaveVendorInfoXML(ByVal vendorInfo As Wic.Vendor.VendorInfo, ByVal IsPeerGroup As Boolean, ByVal CorporateParent As Boolean) As System.String
             ' Fixed True values are passed for the three flags, whatever arguments arrive.
             Return SaveVendorInfo(vendorInfo, True, True, True)
         End Function
 
         ''' <summary>
-        ''' WicVendor.SaveVendorInfo receives vendorInfo alone. The DataSet it returns is serialized
+        ''' WicVendor.SaveVendorInfo receives vendorInfo alone. The vendor it returns is serialized
         ''' as the reply.
         ''' </summary>
-        Private Function SaveVendorInfo(ByVal vendorInfo As Wic.Vendor.WicVendorInfo, ByVal issPeerGroup As Boolean, ByVal isCorporateparent As Boolean, ByVal IsRedeem As Boolean) As System.String
+        Private Function SaveVendorInfo(ByVal vendorInfo As Wic.Vendor.VendorInfo, ByVal issPeerGroup As Boolean, ByVal isCorporateparent As Boolean, ByVal IsRedeem As Boolean) As System.String
             Dim objVendorInfo As WicVendor = New WicVendor()
-            Dim dataSetDummy As DataSet
+            Dim dataSetDummy As Wic.Vendor.VendorInfo
             dataSetDummy = objVendorInfo.SaveVendorInfo(vendorInfo)
             Return DataSetToXml(dataSetDummy)
         End Function
@@ -427,10 +430,10 @@ Namespace VendorServices
         ''' body runs.
         ''' </summary>
         <WebMethod(enableSession:=True)> _
-            Public Function SaveEventXML(ByVal vendorEvent As Wic.Vendor.WicVendorEvent) As System.String
+            Public Function SaveEventXML(ByVal vendorEvent As Wic.Vendor.VendorEvent) As System.String
 
             Dim objVendorEvent As WicVendor = New WicVendor()
-            Dim objDataSet As DataSet
+            Dim objDataSet As Wic.Vendor.VendorEvent
             objDataSet = objVendorEvent.SaveEvent(vendorEvent)
 
             Return DataSetToXml(objDataSet)
@@ -441,8 +444,8 @@ Namespace VendorServices
         ''' serialized as one DataSet.
         ''' </summary>
         <WebMethod(enableSession:=True)> _
-          Public Function SaveFollowupActivityXML(ByVal vendorFollowup As Wic.Vendor.WicVendorFollowup, ByVal secondVendorFollowup As Wic.Vendor.WicVendorFollowup) As System.String
-            Dim objVendorFollowup As WicVendor = New WicVendor()
+          Public Function SaveFollowupActivityXML(ByVal vendorFollowup As Wic.Vendor.FollowupActivity, ByVal secondVendorFollowup As Wic.Vendor.FollowupActivity) As System.String
+            Dim objVendorFollowup As Object = New WicVendor()
             Dim objDataSet As DataSet
             objDataSet = objVendorFollowup.SaveFollowupActivity(vendorFollowup, secondVendorFollowup)
             Return DataSetToXml(objDataSet)

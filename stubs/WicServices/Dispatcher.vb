@@ -1,0 +1,264 @@
+' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
+' Dispatcher: what serves an operation of a service, in this order: (1) the first-commit server class that holds it
+' (057's VendorService: its web method X or XXML),
+' (2) the business manager that the agent's offline branch of that service calls, its method of the operation's name,
+' (3) the stand-in's own code, the method of the operation's name in the class WicServicesStandIn.Operations.<Service>
+' (stubs/WicServices/Operations). The parameters are read by element name into the serving method's parameter types;
+' the answer is written as the client's proxy (057 / 053) reads it.
+
+Imports System.Reflection
+Imports System.Threading
+Imports System.Xml.Serialization
+Imports System.Web.Services.Protocols
+Imports DRALENIA.BPDS
+
+Namespace Global.WicServicesStandIn
+
+    Public NotInheritable Class Dispatcher
+
+        ''' <summary>
+        ''' The services by the file name of their URL, and the classes that serve them, searched in this order (the
+        ''' stand-in's own Operations.&lt;Service&gt; class comes after them).
+        ''' </summary>
+        Private Shared ReadOnly Servers As New Dictionary(Of String, Type())(StringComparer.OrdinalIgnoreCase) From {
+            {"BatchProcessService", {GetType(WIC.BatchProcess.BatchProcessManager)}},
+            {"BreastfeedingServices", {GetType(WIC.Breastfeeding.BreastFeedingManager)}},
+            {"CalendarServices", {GetType(WIC.Calendar.CalendarManager)}},
+            {"DataSyncServicesMIMETO", {GetType(Ralrivel.DataSynchronizationMIMETO.DataSynchronizationMIMETOManager)}},
+            {"FinancialServices", {GetType(WIC.FinancialManagement.FinancialManager)}},
+            {"FoodInstrumentService", {GetType(WIC.FoodInstruments.FoodInstrumentsManager)}},
+            {"InventoryServices", {GetType(WIC.Inventory.InventoryManager)}},
+            {"NonWicAppServices", {GetType(WIC.NonWicApp.NonWicMananger)}},
+            {"ParticipantServices", {GetType(WIC.Participant.ParticipantManager)}},
+            {"SecurityServices", {GetType(WIC.Security.SecurityManager)}},
+            {"SystemService", {GetType(WIC.Utilities.SystemManager)}},
+            {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager)}}
+        }
+
+        ''' <summary>The client proxies' operations by service and operation name: what the client sends and reads.</summary>
+        Private Shared ReadOnly Proxies As Dictionary(Of String, Dictionary(Of String, MethodInfo)) = FindProxies()
+
+        Private Shared ReadOnly Serializers As New Dictionary(Of String, XmlSerializer)
+
+        ''' <summary>
+        ''' Runs the calling thread as the user: the thread principal a staff member of the user at the state office
+        ''' (else the user's first location), with the user's roles there.
+        ''' </summary>
+        Public Shared Sub RunAs(ByVal user As WIC.Security.IUser)
+            Dim security As New WIC.Security.SecurityManager()
+            Dim location As WIC.Security.Location = Nothing
+            For Each candidate As WIC.Security.Location In security.GetLocations(user.UserId)
+                If location Is Nothing OrElse candidate.AgencyId = WIC.LocalCache.BusinessRules.StateOfficeAgencyId() Then location = candidate
+            Next
+            Dim roles As WIC.Security.Roles = If(location Is Nothing, Nothing, security.GetRoles(user.UserId, location.LocationId))
+            Thread.CurrentPrincipal = WIC.Security.StaffMemberFactory.Create(user, roles, location)
+        End Sub
+
+        ''' <summary>Answers one call (the body's first element) of a service with the SOAP envelope of its response.</summary>
+        Public Shared Function Invoke(ByVal service As String, ByVal request As XmlElement) As String
+            Dim operation As String = request.LocalName
+            Dim proxy As MethodInfo = Nothing
+            Dim operations As Dictionary(Of String, MethodInfo) = Nothing
+            If Proxies.TryGetValue(service, operations) Then operations.TryGetValue(operation, proxy)
+
+            Dim arguments As New List(Of XmlElement)
+            For Each n As XmlNode In request.ChildNodes
+                If n.NodeType = XmlNodeType.Element Then arguments.Add(CType(n, XmlElement))
+            Next
+            ' What the client sends: its proxy's parameters (a Nothing argument sends no element), else the elements.
+            Dim sent As List(Of String) = If(proxy Is Nothing, arguments.Select(Function(e) e.LocalName), proxy.GetParameters().Select(Function(p) p.Name)).ToList()
+            Dim method As MethodInfo = Resolve(service, operation, sent, proxy)
+            If method Is Nothing Then Throw New NotSupportedException("The web services stand-in does not serve " & service & "." & operation & ".")
+
+            Dim parameters() As ParameterInfo = method.GetParameters()
+            Dim values(parameters.Length - 1) As Object
+            Dim used As New HashSet(Of XmlElement)
+            For i As Integer = 0 To parameters.Length - 1
+                Dim p As ParameterInfo = parameters(i)
+                Dim element As XmlElement = arguments.FirstOrDefault(Function(e) String.Equals(e.LocalName, p.Name, StringComparison.OrdinalIgnoreCase))
+                If element Is Nothing AndAlso i < arguments.Count AndAlso Not used.Contains(arguments(i)) AndAlso
+                        Not parameters.Any(Function(q) String.Equals(q.Name, arguments(i).LocalName, StringComparison.OrdinalIgnoreCase)) Then element = arguments(i)
+                Dim type As Type = If(p.ParameterType.IsByRef, p.ParameterType.GetElementType(), p.ParameterType)
+                If element IsNot Nothing Then
+                    used.Add(element)
+                    values(i) = FromWire(element, type)
+                ElseIf p.IsOptional AndAlso Not (TypeOf p.DefaultValue Is DBNull) Then
+                    values(i) = p.DefaultValue
+                ElseIf type.IsValueType Then
+                    values(i) = Activator.CreateInstance(type)
+                End If
+            Next
+
+            Dim instance As Object = If(method.IsStatic, Nothing, Activator.CreateInstance(method.ReflectedType))
+            Dim result As Object = method.Invoke(instance, values)
+
+            ' The answer: <OpResponse><OpResult/> and the ByRef parameters, in the proxy's namespace and names.
+            Dim ns As String = request.NamespaceURI
+            If proxy IsNot Nothing Then
+                Dim soap = proxy.GetCustomAttribute(Of SoapDocumentMethodAttribute)()
+                If soap IsNot Nothing AndAlso Not String.IsNullOrEmpty(soap.ResponseNamespace) Then ns = soap.ResponseNamespace
+            End If
+            Dim text As New Text.StringBuilder()
+            Using writer As XmlWriter = XmlWriter.Create(text, New XmlWriterSettings With {.OmitXmlDeclaration = True, .ConformanceLevel = ConformanceLevel.Fragment})
+                writer.WriteStartElement(operation & "Response", ns)
+                If method.ReturnType IsNot GetType(Void) Then
+                    Dim wire As Type = If(proxy Is Nothing, method.ReturnType, proxy.ReturnType)
+                    WriteElement(writer, operation & "Result", ns, ToWire(result, wire), wire)
+                End If
+                Dim proxyOut() As ParameterInfo = If(proxy Is Nothing, parameters, proxy.GetParameters()).Where(Function(q) q.ParameterType.IsByRef).ToArray()
+                Dim k As Integer = 0
+                For i As Integer = 0 To parameters.Length - 1
+                    If parameters(i).ParameterType.IsByRef AndAlso k < proxyOut.Length Then
+                        Dim wire As Type = proxyOut(k).ParameterType.GetElementType()
+                        WriteElement(writer, proxyOut(k).Name, ns, ToWire(values(i), wire), wire)
+                        k += 1
+                    End If
+                Next
+                writer.WriteEndElement()
+            End Using
+            Return SoapServer.Envelope(text.ToString())
+        End Function
+
+        ''' <summary>
+        ''' Every operation of the clients' proxies and what serves it ("Class.Method", or "-" where nothing does yet),
+        ''' one line each: "Service.Operation Class.Method".
+        ''' </summary>
+        Public Shared Function ServedOperations() As List(Of String)
+            Dim lines As New List(Of String)
+            For Each service In Proxies.OrderBy(Function(kv) kv.Key)
+                For Each operation In service.Value.OrderBy(Function(kv) kv.Key)
+                    Dim sent As List(Of String) = operation.Value.GetParameters().Select(Function(p) p.Name).ToList()
+                    Dim method As MethodInfo = Resolve(service.Key, operation.Key, sent, operation.Value)
+                    lines.Add(service.Key & "." & operation.Key & " " & If(method Is Nothing, "-", method.ReflectedType.FullName & "." & method.Name))
+                Next
+            Next
+            Return lines
+        End Function
+
+        ''' <summary>
+        ''' The method that serves an operation: the first class of the service (then Operations.&lt;Service&gt;) with a
+        ''' public method of the operation's name that takes that many arguments; of several, the closest in count. A
+        ''' web service class (057's VendorService) holds an operation X by its web method X or XXML when that takes
+        ''' every parameter the client sends, by name, and answers what the client reads.
+        ''' </summary>
+        Private Shared Function Resolve(ByVal service As String, ByVal operation As String, ByVal sent As List(Of String), ByVal proxy As MethodInfo) As MethodInfo
+            Dim classes As New List(Of Type)
+            Dim known() As Type = Nothing
+            If Servers.TryGetValue(service, known) Then classes.AddRange(known)
+            Dim own As Type = GetType(Dispatcher).Assembly.GetType("WicServicesStandIn.Operations." & service, False, True)
+            If own IsNot Nothing Then classes.Add(own)
+            Dim count As Integer = sent.Count
+            For Each c As Type In classes
+                Dim best As MethodInfo = Nothing
+                Dim isWebService As Boolean = GetType(System.Web.Services.WebService).IsAssignableFrom(c)
+                For Each m As MethodInfo In c.GetMethods(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static)
+                    Dim ps() As ParameterInfo = m.GetParameters()
+                    If isWebService Then
+                        If m.GetCustomAttribute(Of System.Web.Services.WebMethodAttribute)() Is Nothing Then Continue For
+                        If Not String.Equals(m.Name, operation, StringComparison.OrdinalIgnoreCase) AndAlso
+                           Not String.Equals(m.Name, operation & "XML", StringComparison.OrdinalIgnoreCase) Then Continue For
+                        If Not sent.All(Function(n) ps.Any(Function(p) String.Equals(p.Name, n, StringComparison.OrdinalIgnoreCase))) Then Continue For
+                        If proxy IsNot Nothing AndAlso Not proxy.ReturnType.IsAssignableFrom(m.ReturnType) Then Continue For
+                        Return m
+                    End If
+                    If Not String.Equals(m.Name, operation, StringComparison.OrdinalIgnoreCase) OrElse m.DeclaringType Is GetType(Object) Then Continue For
+                    If ps.Count(Function(p) Not p.IsOptional) > count Then Continue For
+                    If best Is Nothing OrElse Math.Abs(ps.Length - count) < Math.Abs(best.GetParameters().Length - count) Then best = m
+                Next
+                If best IsNot Nothing Then Return best
+            Next
+            Return Nothing
+        End Function
+
+        ''' <summary>
+        ''' A parameter from its element: a business object, collection or DataSet that the client sends as XML text
+        ''' (Translator / DataSetTranslator) is read from that text, anything else with XmlSerializer.
+        ''' </summary>
+        Private Shared Function FromWire(ByVal element As XmlElement, ByVal type As Type) As Object
+            If element.GetAttribute("nil", "http://www.w3.org/2001/XMLSchema-instance") = "true" Then
+                Return If(type.IsValueType, Activator.CreateInstance(type), Nothing)
+            End If
+            If type Is GetType(String) OrElse type Is GetType(Object) Then Return element.InnerText
+            Dim isText As Boolean = Not element.ChildNodes.OfType(Of XmlElement)().Any()
+            If isText AndAlso (GetType(BusinessObject).IsAssignableFrom(type) OrElse GetType(BusinessObjectCollection).IsAssignableFrom(type)) Then
+                Dim value As Object = Activator.CreateInstance(type)
+                If element.InnerText <> "" Then
+                    Dim translator As New DRALENIA.BPDS.DataAccess.Translator()
+                    If TypeOf value Is BusinessObjectCollection Then
+                        translator.fromXML(element.InnerText, CType(value, BusinessObjectCollection))
+                    Else
+                        translator.fromXML(element.InnerText, CType(value, BusinessObject))
+                    End If
+                End If
+                Return value
+            End If
+            If isText AndAlso GetType(DataSet).IsAssignableFrom(type) Then
+                Dim data As DataSet = CType(Activator.CreateInstance(type), DataSet)
+                If element.InnerText <> "" Then data.ReadXml(New StringReader(element.InnerText))
+                Return data
+            End If
+            Return Serializer(type, element.LocalName, element.NamespaceURI).Deserialize(New XmlNodeReader(element))
+        End Function
+
+        ''' <summary>
+        ''' A value as the proxy reads it: where the proxy reads XML text and the server has a DataSet, business object
+        ''' or collection, the text the client reads (as 057's VendorService answers, Converter.DataSetToXml).
+        ''' </summary>
+        Private Shared Function ToWire(ByVal value As Object, ByVal wire As Type) As Object
+            If value Is Nothing OrElse wire IsNot GetType(String) OrElse TypeOf value Is String Then Return value
+            Return Global.WIC.ServiceAgents.Converter.DataSetToXml(value)
+        End Function
+
+        Private Shared Sub WriteElement(ByVal writer As XmlWriter, ByVal name As String, ByVal ns As String, ByVal value As Object, ByVal wire As Type)
+            If value Is Nothing Then Return
+            If TypeOf value Is String Then
+                writer.WriteElementString(name, ns, CStr(value))
+                Return
+            End If
+            Dim type As Type = value.GetType()
+            If wire IsNot Nothing AndAlso wire IsNot GetType(Object) AndAlso Not wire.IsInterface AndAlso wire.IsInstanceOfType(value) Then type = wire
+            Serializer(type, name, ns).Serialize(writer, value)
+        End Sub
+
+        Private Shared Function Serializer(ByVal type As Type, ByVal name As String, ByVal ns As String) As XmlSerializer
+            Dim key As String = type.AssemblyQualifiedName & "|" & name & "|" & ns
+            SyncLock Serializers
+                Dim found As XmlSerializer = Nothing
+                If Not Serializers.TryGetValue(key, found) Then
+                    found = New XmlSerializer(type, Nothing, Type.EmptyTypes, New XmlRootAttribute(name) With {.Namespace = ns}, ns)
+                    Serializers(key) = found
+                End If
+                Return found
+            End SyncLock
+        End Function
+
+        ''' <summary>
+        ''' The SOAP client proxies of 057 (first) and 053 by the file name of their URL: each operation's method, whose
+        ''' signature says what the client sends and reads.
+        ''' </summary>
+        Private Shared Function FindProxies() As Dictionary(Of String, Dictionary(Of String, MethodInfo))
+            Dim found As New Dictionary(Of String, Dictionary(Of String, MethodInfo))(StringComparer.OrdinalIgnoreCase)
+            For Each assembly As Assembly In {GetType(WIC.ServiceAgents.ServiceInstance).Assembly, GetType(WIC.LocalCache.BusinessRules).Assembly}
+                For Each t As Type In assembly.GetTypes()
+                    If t.IsAbstract OrElse Not t.IsSubclassOf(GetType(SoapHttpClientProtocol)) Then Continue For
+                    Dim service As String
+                    Try
+                        service = Path.GetFileNameWithoutExtension(New Uri(CType(Activator.CreateInstance(t), SoapHttpClientProtocol).Url).AbsolutePath)
+                    Catch
+                        Continue For
+                    End Try
+                    If Not found.ContainsKey(service) Then found(service) = New Dictionary(Of String, MethodInfo)(StringComparer.OrdinalIgnoreCase)
+                    For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+                        Dim soap = m.GetCustomAttribute(Of SoapDocumentMethodAttribute)()
+                        If soap Is Nothing Then Continue For
+                        Dim operation As String = If(String.IsNullOrEmpty(soap.RequestElementName), m.Name, soap.RequestElementName)
+                        If Not found(service).ContainsKey(operation) Then found(service)(operation) = m
+                    Next
+                Next
+            Next
+            Return found
+        End Function
+
+    End Class
+
+End Namespace
