@@ -193,7 +193,7 @@ int DestroyIcon(void *icon) {
 /* ---- user32: windows of any program, through the X server ---- */
 
 typedef struct _XDisplay Display;
-typedef unsigned long Window;
+typedef unsigned long Window, Atom;
 typedef struct {
     int type;
     Display *display;
@@ -203,6 +203,10 @@ typedef struct {
 typedef int (*XErrorHandler)(Display *, XErrorEvent *);
 extern Display *XOpenDisplay(const char *name);
 extern XErrorHandler XSetErrorHandler(XErrorHandler handler);
+extern Atom XInternAtom(Display *, const char *name, int only_if_exists);
+extern int XGetWindowProperty(Display *, Window, Atom property, long offset, long length, int remove, Atom type,
+                              Atom *actual_type, int *actual_format, unsigned long *items, unsigned long *left,
+                              unsigned char **data);
 extern int XQueryTree(Display *, Window, Window *root, Window *parent, Window **children, unsigned int *count);
 extern int XFree(void *data);
 extern int XMapRaised(Display *, Window);
@@ -211,6 +215,7 @@ extern int XSetInputFocus(Display *, Window, int revert_to, unsigned long time);
 extern int XSync(Display *, int discard);
 #define REVERT_TO_PARENT 2
 #define CURRENT_TIME 0
+#define ICONIC_STATE 3
 
 static int x_failed;
 
@@ -219,30 +224,47 @@ static int x_error(Display *display, XErrorEvent *error) {
     return 0;
 }
 
-/* The window's top-level window (the root's child that holds it); 0 when there is no such window. */
-static Window top_level(Display *display, Window window) {
+/* The window's state as the window manager records it (WM_STATE: 1 normal, 3 iconic); 0 when it records none. */
+static long wm_state(Display *display, Window window) {
+    Atom type;
+    int format;
+    unsigned long items, left;
+    unsigned char *data = NULL;
+    long state = 0;
+    if (XGetWindowProperty(display, window, XInternAtom(display, "WM_STATE", 0), 0, 1, 0, 0, &type, &format,
+                           &items, &left, &data) == 0 && data && items > 0 && format == 32)
+        state = ((long *)data)[0];
+    if (data) XFree(data);
+    return state;
+}
+
+/* The program's top-level window that holds the window: the ancestor the window manager keeps a
+   WM_STATE for, else (no window manager) the root's child; 0 when there is no such window. */
+static Window top_level(Display *display, Window window, long *state) {
     Window root, parent, *children;
     unsigned int count;
     while (window && XQueryTree(display, window, &root, &parent, &children, &count)) {
         if (children) XFree(children);
-        if (parent == root) return window;
+        *state = wm_state(display, window);
+        if (*state || parent == root) return window;
         window = parent;
     }
     return 0;
 }
 
-/* Restores (maps, which takes an iconified window back) or raises and focuses the top-level
-   window; nonzero when the window exists and the X server took the request. */
+/* Restores the top-level window when it is iconified (mapping it takes it back from its icon) or
+   raises and focuses it; nonzero when the window exists and the X server took the request. */
 static long to_front(long window, int restore) {
     static Display *display;
     XErrorHandler previous;
     Window top;
+    long state = 0;
     if (!display) display = XOpenDisplay(NULL);
     if (!display || !window) return 0;
     previous = XSetErrorHandler(x_error);
     x_failed = 0;
-    top = top_level(display, (Window)window);
-    if (top && restore) XMapRaised(display, top);
+    top = top_level(display, (Window)window, &state);
+    if (top && restore && state == ICONIC_STATE) XMapRaised(display, top);
     if (top && !restore) {
         XRaiseWindow(display, top);
         XSetInputFocus(display, top, REVERT_TO_PARENT, CURRENT_TIME);
