@@ -39,7 +39,7 @@ Public Class FinancialManagerTests
         manager.PostJournal(Journal(50))
 
         Dim helper = mServer.NewHelper()
-        Assert.Equal(1, CInt(helper.ExecuteScalar("SELECT COUNT(*) FROM FINANCIALACCOUNTSUMMARY")))
+        Assert.Equal(1, CInt(helper.ExecuteScalar("SELECT COUNT(*) FROM FINANCIALACCOUNTSUMMARY WHERE FINACCTCD = 100")))
         Assert.Equal(400, CInt(helper.ExecuteScalar("SELECT SUMMARYAMT FROM FINANCIALACCOUNTSUMMARY WHERE FUNDID = 1 AND ACCTGPERIOD = 3")))
     End Sub
 
@@ -90,6 +90,51 @@ Public Class FinancialManagerTests
         Assert.Equal(23.4D, CDec(helper.ExecuteScalar("SELECT PAIDAMT FROM FOODINSTRUMENT WHERE SERIALNO = '00012345'")))
         Assert.Equal(0, CInt(helper.ExecuteScalar("SELECT COUNT(*) FROM BANKEXCEPTIONS")))
         Assert.Equal("00012345", helper.ExecuteScalar("SELECT SerialNoPostedTo FROM BankExceptionHistory WHERE LOGID = 5"))
+    End Sub
+
+    <Fact>
+    Public Sub TheFundsAccountsAndScheduleSavedAreWhatAJournalIsOfferedAndAnInquiryShowsThePostedBalance()
+        Dim manager As New FinancialManager()
+        Dim fund As New Fund()
+        fund.FundName = "Infant Formula Grant"
+        fund = manager.SaveFund(fund)
+        Dim account As New FinancialAccount()
+        account.FinancialAccountCode = 120
+        account.FinancialAccountName = "Formula Benefits"
+        Dim links As New FundFinancialAccounts()
+        Dim link As New FundFinancialAccount()
+        link.FundId = fund.FundId
+        link.FinancialAccountCode = 120
+        links.Add(link)
+        manager.SaveFinancialAccount(account, links)
+        Dim natural As New NaturalAccount()
+        natural.NaturalAccountCode = 520
+        natural.NaturalAccountName = "Formula Expense"
+        natural.FinancialAccountTypeCode = "E"
+        natural.NormalAccountBalanceCode = "D"
+        manager.SaveNaturalAccount(natural)
+        Dim period As New AccountingPeriod()
+        period.AccountingYear = 2025
+        period.AccountingPeriodValue = 1
+        period.IsAcocuntingPeriodOpen = True
+        period.StartDate = #1/1/2025#
+        period.EndDate = #1/31/2025#
+        manager.SaveAccountingPeriod(period)
+
+        Dim master As FinancialsMaster = manager.GetFinancialsMaster(True, True, True, True, True)
+        Assert.Contains(master.Funds.Cast(Of Fund)(), Function(f) f.FundName = "Infant Formula Grant")
+        Assert.Contains(master.FundFinancialAccounts.Cast(Of FundFinancialAccount)(), Function(f) f.FundId = fund.FundId AndAlso f.FinancialAccountCode = 120)
+        Assert.Contains(master.AccountingPeriods.Cast(Of AccountingPeriod)(), Function(a) a.AccountingYear = 2025)
+
+        Dim info As JournalInfo = Journal(40)
+        info.Journal.AccountingYear = 2025
+        info.Journal.AccountingPeriod = 1
+        info.JournalEntries(0).FundId = fund.FundId
+        info.JournalEntries(0).FinancialAccountCode = 120
+        info.JournalEntries(0).NaturalAccountCode = 520
+        manager.PostJournal(info)
+        Dim balances As FinancialAccountSummaries = manager.GetFinancialAccountBalances(fund.FundId, 120, 520, 2025, 1, "A")
+        Assert.Equal(40D, balances(1).SummaryAmount)
     End Sub
 
 End Class
