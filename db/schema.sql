@@ -3547,16 +3547,15 @@ CREATE TABLE V_REBATE_PROJECTION (
     REBATEPERUNIT decimal(18,2) NULL
 );
 
--- V_REBATE_SUPPLIER_LIST (a view in the product; a table here): Mapping/DistributionItemMapping.vb
-CREATE TABLE V_REBATE_SUPPLIER_LIST (
-    SupplierId int NULL,
-    SupplierName varchar(50) NULL,
-    Address varchar(145) NULL,
-    Telephone varchar(20) NULL,
-    Status varchar(2) NULL,
-    EffectiveDate datetime NULL,
-    ExpirationDate datetime NULL
-);
+-- V_REBATE_SUPPLIER_LIST: Mapping/DistributionItemMapping.vb (RebateSupplierListItemMapping); one row per rebate
+-- supplier with its address, telephone and status, and the dates of its latest agreement.
+CREATE VIEW V_REBATE_SUPPLIER_LIST AS
+SELECT s.SUPPLIERID AS SupplierId, s.SUPPLIERNAME AS SupplierName,
+       TRIM(COALESCE(s.ADDRESS1, '') || ' ' || COALESCE(s.ADDRESS2, '') || ', ' || COALESCE(s.CITY, '') || ' ' || COALESCE(s.STATECD, '') || ' ' || COALESCE(s.ZIPCODE, '')) AS Address,
+       s.TELEPHONE AS Telephone, s.STATUSCD AS Status,
+       (SELECT a.EFFECTIVEDT FROM REBATEAGREEMENT a WHERE a.SUPPLIERID = s.SUPPLIERID ORDER BY a.EFFECTIVEDT DESC LIMIT 1) AS EffectiveDate,
+       (SELECT a.EXPIRATIONDT FROM REBATEAGREEMENT a WHERE a.SUPPLIERID = s.SUPPLIERID ORDER BY a.EFFECTIVEDT DESC LIMIT 1) AS ExpirationDate
+FROM REBATESUPPLIER s;
 
 -- ======== 050_WICFoodInstruments
 
