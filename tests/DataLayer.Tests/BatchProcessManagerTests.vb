@@ -74,4 +74,24 @@ Public Class BatchProcessManagerTests
         Assert.Equal(20D, CDec(days.Tables(0).Rows(2)("TotalPaid")))
     End Sub
 
+    <Fact>
+    Public Sub AStuckJobsFilesAreClearedAndTheInterrogatorLogListsEveryProcessUntilPurged()
+        Dim manager As New BatchProcessManager()
+        manager.UpdateProcessStatus("BIRS", False)
+        manager.SaveScheduledJobStatus("BIRS", manager.GetCurrentDBDateTime(), 9)
+        manager.SaveBatchProcessLogMessage("Batch issue resolution stopped.", "BIRS")
+        manager.SaveBatchProcessLogMessage("Month End has been scheduled.", "MONTHEND")
+        Assert.True(manager.GetBatchProcessStatus("BIRS").HasErrors)
+        Assert.Equal("BIRS", manager.GetCurrentlyExecuting()(0).ProcessId)
+
+        manager.DeleteCurrentlyExecutingInfo("BIRS")
+        manager.DeleteScheduledJobStatus()
+
+        Assert.Equal(0, manager.GetCurrentlyExecuting().Count)
+        Assert.False(manager.GetBatchProcessStatus("BIRS").HasErrors)
+        Assert.Equal(2, manager.GetBatchProcessLogMessages("", Today, Today).Count)
+        manager.PurgeBatchProcessLogMessages("", Today, Today)
+        Assert.Equal(0, manager.GetBatchProcessLogMessages("", Today, Today).Count)
+    End Sub
+
 End Class
