@@ -1147,6 +1147,17 @@ INSERT OR IGNORE INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (411, 1);
 INSERT OR IGNORE INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (711, 1);
 INSERT OR IGNORE INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (742, 1);
 
+-- WicSystemAdmin's EBT management (007 frmEBTManagementUtil, Y4): the EBT batch files whose sequence numbers it shows
+-- and resets (dictionary EBTBatchFileNames, ExternalID = the batch transaction type of EBTBATCHTRANSACTIONLOG) and the
+-- processor's daily files it can recover (EBTDailyFileNames).
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTBatchFileNames', 'APL', 'Authorized Product List', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTBatchFileNames', 'CATSUBCAT', 'Category and Subcategory', 2, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTBatchFileNames', 'VENDOR', 'Authorized Vendors', 3, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTDailyFileNames', 'REDEMPTION', 'Redemption', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTDailyFileNames', 'EXPIRED', 'Expired Benefits', 2, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTDailyFileNames', 'VENDORACTIVITY', 'Vendor Activity', 3, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTDailyFileNames', 'WICACTIVITY', 'WIC Activity', 4, 'Y', 'Y', 'N');
+
 -- Appointments (P4): the caption the scheduling window (005 frmAppointmentScheduling, at the end of its load)
 -- shows over the participant's medical update date (053 BusinessRules.GetClnMedicalUpdateLabelValue, which fails
 -- when the rule is missing, so the window reports an error on every open).

@@ -10585,6 +10585,18 @@ CREATE TABLE GRANTEE (
     PRIMARY KEY (GRANTEEID)
 );
 
+-- EBTBATCHTRANSACTIONLOG: the log of the EBT batch files sent to the processor, one row per file (052
+-- QUALATIABatchFileSequenceNumber: a batch file type's next sequence number is its highest UNIQUEMESSAGEID plus 1).
+CREATE TABLE EBTBATCHTRANSACTIONLOG (
+    UNIQUEMESSAGEID varchar(20) NOT NULL,
+    TRANSACTIONBEGINDATE datetime NULL,
+    USERID varchar(20) NULL,
+    BATCHTRANSACTIONTYPE varchar(20) NOT NULL,
+    TRANSACTIONENDDATE datetime NULL,
+    OUTCOMETYPEID int NULL,
+    PRIMARY KEY (BATCHTRANSACTIONTYPE, UNIQUEMESSAGEID)
+);
+
 -- EBTCONNECTIONINFO: the EBT processor's settings by NAME (052 QUALATIAConnectionInfo.LoadConnectionInfo; the batch
 -- files' CatSubcatLastTransmitDate and APLLastTransmitDate, which GetQUALATIACatSubcatExportList and
 -- GetJPMAPLExportList read; JPMWICActivityImport's SEBT_ProfileNum).

@@ -38,4 +38,12 @@ Public Class SystemAdminJobTests
         Assert.False(String.IsNullOrEmpty(listed(0).ApplicationEnd))
     End Sub
 
+    <Fact>
+    Public Sub AnEBTBatchFilesNextSequenceNumberIsTheOneItIsResetTo()
+        Dim sequence As New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber()
+        Assert.Equal(1L, sequence.GetNextSequenceNumber("APL"))
+        Call New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber().ResetSequenceNumber("APL", 7)
+        Assert.Equal(7L, New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber().GetNextSequenceNumber("APL"))
+    End Sub
+
 End Class
