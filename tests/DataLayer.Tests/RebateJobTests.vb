@@ -34,7 +34,7 @@ Public Class RebateJobTests
         payment.TransactionAmount = 150D
         Call New FinancialManager().SaveRebateAccountTransaction(payment)
 
-        Dim listed As RebateSupplierListItem = New FinancialManager().GetRebateSupplierListItems()(0)
+        Dim listed As RebateSupplierListItem = New FinancialManager().GetRebateSupplierListItems().Cast(Of RebateSupplierListItem)().Single(Function(s) s.SupplierId = supplier.SupplierId)
         Assert.Equal("Formula Maker", listed.SupplierName)
         Assert.Equal(#12/31/2025#, listed.ExpirationDTTM)
         Assert.Equal(1, New FinancialManager().GetRebateManufacturerProducts(supplier.SupplierId, "").Count)
