@@ -148,6 +148,7 @@ Namespace Global.WicServicesStandIn
             Dim own As Type = GetType(Dispatcher).Assembly.GetType("WicServicesStandIn.Operations." & service, False, True)
             If own IsNot Nothing Then classes.Add(own)
             Dim count As Integer = sent.Count
+            Dim fallback As MethodInfo = Nothing
             For Each c As Type In classes
                 Dim best As MethodInfo = Nothing
                 Dim isWebService As Boolean = GetType(System.Web.Services.WebService).IsAssignableFrom(c)
@@ -165,9 +166,11 @@ Namespace Global.WicServicesStandIn
                     If ps.Count(Function(p) Not p.IsOptional) > count Then Continue For
                     If best Is Nothing OrElse Math.Abs(ps.Length - count) < Math.Abs(best.GetParameters().Length - count) Then best = m
                 Next
-                If best IsNot Nothing Then Return best
+                ' A method that drops some of what the client sends serves only when no later class takes it all.
+                If best IsNot Nothing AndAlso best.GetParameters().Length >= count Then Return best
+                If fallback Is Nothing Then fallback = best
             Next
-            Return Nothing
+            Return fallback
         End Function
 
         ''' <summary>

@@ -1,0 +1,64 @@
+' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
+' Operations.BatchProcessService: the operations of BatchProcessService that no manager serves, written from their
+' caller (007 frmEBTManagementUtil, Y4): the EBT connection settings (052 QUALATIAConnectionInfo over EBTCONNECTIONINFO
+' and COMMREQUEST), the next number of an EBT batch file (052 QUALATIABatchFileSequenceNumber over
+' EBTBATCHTRANSACTIONLOG), and the EBT processor's data files and logs, which this machine cannot reach: those
+' operations answer that the processor is not available.
+
+Imports Ralrivel.PrineTix
+
+Namespace Global.WicServicesStandIn.Operations
+
+    Public Class BatchProcessService
+
+        Private Const ProcessorUnavailable As String = "The EBT processor is not available: its files cannot be read."
+
+        Public Function GetEBTConnectionInfo() As DataSet
+            Dim info As New QUALATIAConnectionInfo(New dsQUALATIAConnectionInfo())
+            info.LoadConnectionInfo()
+            Return info.DataSet
+        End Function
+
+        Public Function SaveEBTConnectionInfo(ByVal connectionInfoXmlData As String) As String
+            Dim data As New dsQUALATIAConnectionInfo()
+            data.ReadXml(New StringReader(connectionInfoXmlData))
+            Call New QUALATIAConnectionInfo(data).SaveEBTConnectionInfo()
+            Return String.Empty
+        End Function
+
+        Public Function GetNxtSeqNum(ByVal batchTransType As String) As String
+            Return New QUALATIABatchFileSequenceNumber().GetNextSequenceNumber(batchTransType).ToString()
+        End Function
+
+        Public Function ResetSequenceNumber(ByVal batchTransType As String, ByVal newSeqNum As Long) As String
+            Call New QUALATIABatchFileSequenceNumber().ResetSequenceNumber(batchTransType, newSeqNum)
+            Return String.Empty
+        End Function
+
+        Public Function GetRedemptionData(ByVal ebtDataFileDate As Date) As String
+            Throw New InvalidOperationException(ProcessorUnavailable)
+        End Function
+
+        Public Function GetExpiredBenefitsData(ByVal ebtDataFileDate As Date) As String
+            Throw New InvalidOperationException(ProcessorUnavailable)
+        End Function
+
+        Public Function GetVendorActivityData(ByVal ebtDataFileDate As Date) As String
+            Throw New InvalidOperationException(ProcessorUnavailable)
+        End Function
+
+        Public Function GetWICActivityData(ByVal ebtDataFileDate As Date) As String
+            Throw New InvalidOperationException(ProcessorUnavailable)
+        End Function
+
+        Public Function GetQUALATIAReturnFileServiceData(ByVal startDate As Date, ByVal endDate As Date) As String
+            Throw New InvalidOperationException(ProcessorUnavailable)
+        End Function
+
+        Public Function RecoverBatchFile(ByVal batchTransType As String, ByVal fileDate As Date) As String
+            Throw New InvalidOperationException(ProcessorUnavailable)
+        End Function
+
+    End Class
+
+End Namespace

@@ -1,0 +1,16 @@
+' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
+' Operations.SystemService: the operations of SystemService that the manager serves under another name, written from
+' their callers: the process control dates of the financial reports (038 FNS798Statement) are 022 SystemManager's
+' GetProcessControlInformation.
+
+Namespace Global.WicServicesStandIn.Operations
+
+    Public Class SystemService
+
+        Public Function GetProcessControlInfo() As WIC.Utilities.ProcessControl
+            Return New WIC.Utilities.SystemManager().GetProcessControlInformation()
+        End Function
+
+    End Class
+
+End Namespace
