@@ -22,7 +22,11 @@ mkdir -p bin/LocalData
 # A new session: the shared memory cache of an earlier one whose programs were killed (stubs/Win32) goes.
 rm -f /dev/shm/wic-* 2>/dev/null || true
 export MONO_IOMAP=all
+# The workstation's regional settings are those of a US clinic: amounts in dollars ("$1,500.00").
+export LANG=en_US.UTF-8
 cd bin
+# The programs print to the printing-system stand-in (stubs/Printer), which System.Drawing finds first.
+export LD_LIBRARY_PATH="$PWD/printer${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 
 mono SqlServerStandIn.exe > SqlServerStandIn.log 2>&1 &
 server=$!

@@ -101,7 +101,7 @@ Public Class BusinessObjectCollection
     ''' mCustomer.Search();
     ''' mCustomer.Sort("CustNo",DataAccess.SortDirection.sdAscending);
     ''' </code></example>
-    Public Overloads Sub Sort(ByVal PropertyName As String, ByVal Direction As DataAccess.SortDirection)
+    Public Overloads Sub Sort(ByVal PropertyName As String, Optional ByVal Direction As DataAccess.SortDirection = DataAccess.SortDirection.sdAscending)
         ' ArrayList.Sort is not stable, so items with equal keys may change relative order.
         Dim xBOComparer As New BusinessObjectComparer
         xBOComparer.PropertyName = PropertyName

@@ -198,8 +198,9 @@ Public Sub SelectRow(ByVal row As Integer)
     ' row.
     Me.CurrentRowIndex = row
     ' MyBase, not Me: the Select overload below calls SelectRow, so Me.Select here would
-    ' recurse without end.
-    MyBase.Select(row)
+    ' recurse without end. A row already selected is left as it is: Mono's grid repaints it
+    ' again, and the repaint (DataGrid_Invalidated) would select it again without end.
+    If Not IsSelected(row) Then MyBase.Select(row)
 
     ' Raised once per call, so loops that call SelectRow raise it once per row.
     RaiseEvent SelectionChanged()
@@ -339,8 +340,9 @@ Private Sub DataGrid_Invalidated(ByVal sender As Object, ByVal e As System.Windo
                         If Me.TableStyles.Count > 0 AndAlso bHasRW = False AndAlso Me.DataSource IsNot Nothing Then
                             ' Only when every column is read-only is the current cell's row
                             ' re-selected, keeping the whole row highlighted; each pass raises
-                            ' SelectionChanged.
-                            Me.SelectRow(Me.CurrentCell.RowNumber)
+                            ' SelectionChanged. It is done once the grid's own work is over:
+                            ' Mono's grid repaints rows while it walks its selected rows.
+                            Me.BeginInvoke(New Action(Of Integer)(AddressOf SelectRow), Me.CurrentCell.RowNumber)
                         End If
                     Else
                         'nothing to select
@@ -364,6 +366,14 @@ Protected Overrides Sub OnLayout(ByVal levent As System.Windows.Forms.LayoutEven
     ' The header height is set before the base layout measures the grid.
     setColumnHeaderSize()
     MyBase.OnLayout(levent)
+End Sub
+
+Protected Overrides Sub OnLeave(ByVal e As System.EventArgs)
+    ' Mono's DataGrid ends the edit of its list manager on leaving, also while no data source gives it one.
+    Try
+        MyBase.OnLeave(e)
+    Catch ex As NullReferenceException When ListManager Is Nothing
+    End Try
 End Sub
 
 Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)

@@ -54,6 +54,19 @@ Public Class WaitingListJobTests
         Assert.Equal("Capital City", notices(0).HouseholdCity)
         Assert.True(notices(0).IsActivationNoticeQueued)
     End Sub
+
+    ''' <summary>
+    ''' As frmPrescreenApplicant asks on saving, under the shipped profile (priority 6 no longer served): a postpartum
+    ''' woman who does not breastfeed goes on the list, an infant does not, nor does she with a VOC document.
+    ''' </summary>
+    <Fact>
+    Public Sub AnApplicantAtAnUnservedPriorityMeetsTheWaitingListCriteria()
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        Assert.True(agent.VerifyWaitingListCriteria("N", Today.AddYears(-25), False, ""))
+        Assert.False(agent.VerifyWaitingListCriteria("I", Today.AddMonths(-2), False, ""))
+        Assert.False(agent.VerifyWaitingListCriteria("N", Today.AddYears(-25), True, ""))
+    End Sub
 End Class
 
 ''' <summary>

@@ -437,11 +437,12 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
 
         Private mValueText As String = ""
 
-        ''' <summary>ValueChanged follows the value: a new mask over no input leaves it as it was.</summary>
+        ''' <summary>TextChanged and ValueChanged follow the text shown: a new mask, prompt or literals ("$.") over no
+        ''' input leave it as it was.</summary>
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
-            MyBase.OnTextChanged(e)
             If Text = mValueText Then Return
             mValueText = Text
+            MyBase.OnTextChanged(e)
             RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Sub
 

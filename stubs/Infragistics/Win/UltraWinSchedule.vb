@@ -649,7 +649,8 @@ Namespace Infragistics.Win.UltraWinSchedule
         Public Shadows Property Value() As Object
             Get
                 If mIsNull Then Return If(mOutside.HasValue, CObj(mOutside.Value), DBNull.Value)
-                Return MyBase.Value
+                ' A date picked or typed is the day alone, unless the format shows the time.
+                Return If(mFormat.ToLowerInvariant().Contains("h"), MyBase.Value, MyBase.Value.Date)
             End Get
             Set(ByVal v As Object)
                 Dim wasNull As Boolean = mIsNull

@@ -59,6 +59,13 @@ Namespace Windows.Forms
                 mHaloColor = Value
             End Set
         End Property
+        ''' <summary>
+        ''' Under Mono a form's TransparencyKey is not honoured, so the overlay would cover the form it
+        ''' halos and take its clicks and keys: there it is not shown, and the broken-rule message alone tells.
+        ''' </summary>
+        Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+            MyBase.SetVisibleCore(value AndAlso Type.GetType("Mono.Runtime") Is Nothing)
+        End Sub
         Public Sub New()
             MyBase.New()
             '
