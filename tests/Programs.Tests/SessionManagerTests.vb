@@ -37,15 +37,14 @@ Public Class SessionManagerTests
 
     <Fact>
     Public Sub LogOffClosesARunningModuleProgram()
+        ' The workstation's settings (as start.sh copies them) name the session manager that closes the programs.
+        File.Copy(Path.Combine(BinFolder, "..", "config", "SessionSettings.xml"), Path.Combine(BinFolder, "SessionSettings.xml"), True)
         Dim program As Process = StartProgram("ParticipantList.exe", "clinic")
         Try
             Threading.Thread.Sleep(5000)
             Assert.False(program.HasExited)
 
-            ' The workstation's settings name the session manager that closes the session's programs.
-            Dim settings As WIC.Common.SessionSettings = WIC.Common.SessionSettings.Load(True)
-            settings.SessionManager = "WicSessionManager.exe"
-            settings.Save()
+            WIC.Common.SessionSettings.Load(True)
             ' The tray's Log off (and the inactivity time-out) end the session this way.
             WicSessionManager.frmMain.Logout()
 
