@@ -7823,9 +7823,78 @@ CREATE TABLE APPSTOREHOURS (
     PRIMARY KEY (FOLLOWUPACTIVITYID)
 );
 
--- APPVENDOR: AppVendor.vb
+-- APPVENDOR: AppVendor.vb, a vendor as the application wizard keeps it (the columns of VENDOR, 059 VendorMapping, by
+-- its follow-up activity).
 CREATE TABLE APPVENDOR (
     FOLLOWUPACTIVITYID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    TRADENAME varchar(50) NULL,
+    STAMPNUMBER varchar(7) NULL,
+    CURRENTSTATUS varchar(1) NULL,
+    PEERGROUP int NULL,
+    CORPORATEPARENTID int NULL,
+    USERID varchar(20) NULL,
+    OTHEROWNERSHIPSTRUCTUREID int NULL,
+    HEALTHCOUNTYCD varchar(3) NULL,
+    GROCERYSUPPLIERID int NULL,
+    PHARMACYWHOLESALERID int NULL,
+    MILKWHOLESALERID int NULL,
+    FORMULAWHOLESALERID int NULL,
+    CENSUSTRACT decimal(18,2) NULL,
+    TELEPHONE varchar(10) NULL,
+    DIRECTIONS varchar(4000) NULL,
+    STORETYPEID int NULL,
+    OPENREQUIREDHOURS varchar(1) NULL,
+    FEDERALTAXNUMBER varchar(10) NULL,
+    SQUAREFOOTAGE int NULL,
+    CHECKOUTREGISTERS int NULL,
+    CASHIERS int NULL,
+    ELECTRONICSCANNERS varchar(1) NULL,
+    RECOGNIZEWICFOODS varchar(1) NULL,
+    ANNUALGROSSSALES int NULL,
+    ANNUALFOODSALES decimal(18,2) NULL,
+    ANNUALNONFOODSALES decimal(18,2) NULL,
+    FSAUTHORIZATIONNUMBER varchar(15) NULL,
+    APPLICATIONPENDING varchar(1) NULL,
+    AUTHORIZATIONDATE datetime NULL,
+    KOSHERFOODS varchar(1) NULL,
+    HEALTHID varchar(8) NULL,
+    EBT varchar(1) NULL,
+    OWNERSHIPSTRUCTURE varchar(1) NULL,
+    OTHEROWNERSHIPSTRUCTURE varchar(1) NULL,
+    CURRENTAPPLICATION varchar(1) NULL,
+    STATESALESTAXNUMBER varchar(15) NULL,
+    BANKNAME varchar(50) NULL,
+    BANKTRANSITNUMBER varchar(25) NULL,
+    ACCOUNTNUMBER varchar(25) NULL,
+    LASTSTATUSCHANGEDATE datetime NULL,
+    CURRENTLYENROLLED varchar(1) NULL,
+    DATEINITCONTRACT datetime NULL,
+    CONTRACTSTARTDATE datetime NULL,
+    CONTRACTENDDATE datetime NULL,
+    FISCALYEARSTART datetime NULL,
+    FISCALYEAREND datetime NULL,
+    PENDINGDISQUALDATE datetime NULL,
+    REINSTATEDATE datetime NULL,
+    ANNUALWICFOODSALES int NULL,
+    ANNUALNONWICFOODSALES int NULL,
+    EMAILADDRESS varchar(100) NULL,
+    FAXNBR varchar(10) NULL,
+    UPDATERECORD varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    AREAID int NULL,
+    ANNUALSNAPFOODSALES int NULL,
+    CERTIFICATIONDATE datetime NULL,
+    AnnualAlcoholSales int NULL,
+    AnnualTobaccoSales int NULL,
+    AnnualOtherNonWicSales int NULL,
+    BankTelephone varchar(100) NULL,
+    BankEmailAddress varchar(100) NULL,
+    Above50PercentVendor varchar(1) NULL,
+    APLTYPE varchar(10) NULL,
     PRIMARY KEY (FOLLOWUPACTIVITYID)
 );
 
@@ -8949,6 +9018,42 @@ CREATE TABLE VendorAlertType (
     VendorAlertTypeID int NOT NULL,
     Description varchar(50) NULL,
     PRIMARY KEY (VendorAlertTypeID)
+);
+
+-- VENDOREVENTLOGSUBTAB, VENDORSUBTABEVENTSFOLLOWUPS (059 VendorManager.GetEventLogSubTabs, GetSubTabEventsFollowups,
+-- SaveSubtabEventsFollowups): the sub-tabs of a vendor folder's Event Log (036 ctlEventsTab.EventActivityType) and the
+-- event and follow-up types (reference dictionary EVENTTYPE) grouped under each.
+CREATE TABLE VENDOREVENTLOGSUBTAB (
+    TABID int NOT NULL,
+    NAME varchar(50) NULL,
+    PRIMARY KEY (TABID)
+);
+
+CREATE TABLE VENDORSUBTABEVENTSFOLLOWUPS (
+    TABID int NOT NULL,
+    EXTERNALID varchar(10) NOT NULL,
+    DESCRIPTION varchar(135) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    PRIMARY KEY (TABID, EXTERNALID)
+);
+
+-- VendorOnlineApplicationParameters (059 VendorManager.Get/SetVendorOnlineApplicationParameters): the settings of the
+-- online vendor application by page (040 frmManageOnlineAppParams: a radio row is asked or shown when its Value is
+-- not 'N', a textbox row holds its text; 064 FrmOnlineProfile reads Web Access Information / ExpirationDays).
+CREATE TABLE VendorOnlineApplicationParameters (
+    VendorOnlineApplicationParametersID int NOT NULL,
+    Page varchar(50) NULL,
+    Feature varchar(50) NULL,
+    Display varchar(100) NULL,
+    ControlType varchar(20) NULL,
+    StateRequired varchar(1) NULL,
+    Value varchar(100) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDttm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDttm datetime NULL,
+    PRIMARY KEY (VendorOnlineApplicationParametersID)
 );
 
 -- VENDORCIVILMONEYPENALTY: Mapping/CivilMoneyPenaltyMapping.vb

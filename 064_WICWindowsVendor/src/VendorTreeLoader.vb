@@ -251,6 +251,8 @@ Public Class VendorTreeLoader
         Dim fieldInfo As FieldInfo = _
           ctl.[GetType]().GetField("EVENT_SELECTEDINDEXCHANGED", _
           BindingFlags.[Static] Or BindingFlags.NonPublic)
+        ' Mono's ComboBox keeps the same event key under another name.
+        If fieldInfo Is Nothing Then fieldInfo = GetType(ComboBox).GetField("SelectedIndexChangedEvent", BindingFlags.[Static] Or BindingFlags.NonPublic)
         ' using GetValue()
         FieldInfoValue = fieldInfo.GetValue(ctl)
         ' Find event property

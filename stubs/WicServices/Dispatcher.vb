@@ -32,7 +32,8 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices", {GetType(WIC.Participant.ParticipantManager)}},
             {"SecurityServices", {GetType(WIC.Security.SecurityManager)}},
             {"SystemService", {GetType(WIC.Utilities.SystemManager)}},
-            {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager)}}
+            {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager)}},
+            {"VendorAlertService", {GetType(WIC.Vendor.VendorAlertDataManager)}}
         }
 
         ''' <summary>The client proxies' operations by service and operation name: what the client sends and reads.</summary>
@@ -181,8 +182,20 @@ Namespace Global.WicServicesStandIn
             If element.GetAttribute("nil", "http://www.w3.org/2001/XMLSchema-instance") = "true" Then
                 Return If(type.IsValueType, Activator.CreateInstance(type), Nothing)
             End If
+            If type Is GetType(Object) Then
+                ' An Object the client sends carries its type (xsi:type="xsd:boolean" ...): the managers test it.
+                Dim sent As String = element.GetAttribute("type", "http://www.w3.org/2001/XMLSchema-instance")
+                Select Case sent.Substring(sent.IndexOf(":"c) + 1)
+                    Case "boolean" : Return XmlConvert.ToBoolean(element.InnerText)
+                    Case "int" : Return XmlConvert.ToInt32(element.InnerText)
+                    Case "dateTime" : Return XmlConvert.ToDateTime(element.InnerText, XmlDateTimeSerializationMode.RoundtripKind)
+                End Select
+            End If
             If type Is GetType(String) OrElse type Is GetType(Object) Then Return element.InnerText
             Dim isText As Boolean = Not element.ChildNodes.OfType(Of XmlElement)().Any()
+            ' The vendor windows send objects as FromObjectToXML writes them (XmlSerializer: its root declares the xsi
+            ' namespace), as XML text; those are read back the same way.
+            If isText AndAlso element.InnerText.Contains("xmlns:xsi=") Then Return Global.WIC.Common.Utilities.FromXMLToObject(element.InnerText, type)
             If isText AndAlso (GetType(BusinessObject).IsAssignableFrom(type) OrElse GetType(BusinessObjectCollection).IsAssignableFrom(type)) Then
                 Dim value As Object = Activator.CreateInstance(type)
                 If element.InnerText <> "" Then

@@ -30,7 +30,13 @@ Namespace Converter
                     xml = text.ToString()
                 End Using
             Else
-                Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(data, xml)
+                Try
+                    Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(data, xml)
+                Catch
+                    ' An object the Translator cannot write (a VendorInfo holds typed DataSets) as FromObjectToXML
+                    ' writes it, which its callers (WIC.Common.Utilities.FromXMLToObject) read.
+                    xml = Global.WIC.Common.Utilities.FromObjectToXML(data)
+                End Try
             End If
             Return xml
         End Function

@@ -62,12 +62,19 @@ Namespace WIC.Common
             End Using
         End Function
 
-        ''' <summary>An object of the given type read back from XML written by FromObjectToXML.</summary>
+        ''' <summary>
+        ''' An object of the given type read back from XML written by FromObjectToXML; a business object collection
+        ''' that the web services answer as the Translator writes it (root named after its type) is read by the
+        ''' Translator.
+        ''' </summary>
         Public Shared Function FromXMLToObject(ByVal xml As String, ByVal objectType As Type) As Object
             Dim serializer As New System.Xml.Serialization.XmlSerializer(objectType)
-            Using reader As New System.IO.StringReader(xml)
-                Return serializer.Deserialize(reader)
+            Using reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(New System.IO.StringReader(xml))
+                If serializer.CanDeserialize(reader) OrElse Not GetType(DRALENIA.BPDS.BusinessObjectCollection).IsAssignableFrom(objectType) Then Return serializer.Deserialize(reader)
             End Using
+            Dim collection As DRALENIA.BPDS.BusinessObjectCollection = CType(Activator.CreateInstance(objectType), DRALENIA.BPDS.BusinessObjectCollection)
+            Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(xml, collection)
+            Return collection
         End Function
 
         ''' <summary>

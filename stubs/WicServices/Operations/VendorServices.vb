@@ -1,0 +1,32 @@
+' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
+' Operations.VendorServices: operations of the vendor service that neither 057's VendorService nor 059's VendorManager
+' holds, written from their callers (the vendor windows of 040, 036 and 064), doing their work on the central
+' database through the vendor manager.
+
+Imports DRALENIA.BPDS.DataAccess
+
+Namespace Global.WicServicesStandIn.Operations
+
+    Public Class VendorServices
+
+        ''' <summary>
+        ''' The vendors a group training is scheduled for (040 frmScheduleGroupTraining), by vendor id, store types,
+        ''' peer groups, status, county, city and ZIP code (those given), as the Translator writes VendorTrainingListItems.
+        ''' </summary>
+        Public Function SearchTraining(ByVal VendorId As String, ByVal VendorTypeCode() As Integer, ByVal PeerGroup() As Integer, ByVal Status As String, ByVal CountyCode As String, ByVal CityCode As String, ByVal ZipCode As String) As String
+            Dim found As DataSet = New WIC.Vendor.VendorManager().Search(pStatusCodes:=Status, pZipCode:=ZipCode, pCityCode:=CityCode, pCountyCode:=CountyCode,
+                pPeerGroupCodes:=List(PeerGroup), pVendorIds:=VendorId, pStoreTypeIds:=List(VendorTypeCode), pReturnScheduleTrainingColumns:=True)
+            Dim items As Object = WIC.Common.ObjectTranslator.fromXML(found.GetXml(), GetType(WIC.Vendor.VendorTrainingListItems))
+            Dim xml As String = Nothing
+            Call New Translator().WriteXMLResponse(items, xml)
+            Return xml
+        End Function
+
+        Private Shared Function List(ByVal values() As Integer) As String
+            If values Is Nothing Then Return Nothing
+            Return String.Join(",", values)
+        End Function
+
+    End Class
+
+End Namespace

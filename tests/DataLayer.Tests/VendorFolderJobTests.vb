@@ -1,0 +1,40 @@
+Imports WIC.Common
+Imports WIC.ServiceAgents
+Imports WIC.Vendor
+
+''' <summary>
+''' The jobs of VendorFolder (036), which works online: through the programs' SOAP clients, as its windows call them,
+''' against the central web services stand-in and its database.
+''' </summary>
+Public Class VendorFolderJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    ''' <summary>
+    ''' VF1: the folder opens on the vendor's info with its physical address; a changed store name, saved as the folder
+    ''' saves it, changes that vendor and adds none.
+    ''' </summary>
+    <Fact>
+    Public Sub AVendorsProfileIsOpenedAndSaved()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('301', 'Corner Grocery', '3001', '3')")
+        central.ExecuteNonQuery("INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode) VALUES (3001, '12 Elm St', 'Springfield', 'ZZ', '12345')")
+        central.ExecuteNonQuery("INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (3001, 'VENDOR', '301', 3001, 'Phys', 'Y')")
+
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("301"), GetType(VendorInfo)), VendorInfo)
+        info.Vendor.TradeName = "Corner Grocery Store"
+        Dim saved = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().SaveVendorInfo(Utilities.FromObjectToXML(info)), GetType(VendorInfo)), VendorInfo)
+
+        Assert.Equal("Springfield", info.Vendor.AddressesAndContacts.Addresses(0).City)
+        Assert.Equal("Corner Grocery Store", saved.Vendor.TradeName)
+        Assert.Equal("Corner Grocery Store", central.ExecuteScalar("SELECT TRADENAME FROM VENDOR WHERE VENDORID = '301'"))
+        Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VENDOR WHERE TRADENAME IS NULL")))
+    End Sub
+
+End Class
