@@ -22,6 +22,16 @@ Namespace Global.WicServicesStandIn.Operations
             Return xml
         End Function
 
+        ''' <summary>
+        ''' The vendor's price list of an earlier date with its prices (036 ctlFoodPricing, when a date is picked), as
+        ''' the Translator writes VendorPriceListItems: the vendor manager's GetPreviousVendorPrice.
+        ''' </summary>
+        Public Function GetPreviousVendorPriceLists(ByVal vendorId As String, ByVal pricelistdate As Date) As String
+            Dim xml As String = Nothing
+            Call New Translator().WriteXMLResponse(New WIC.Vendor.VendorManager().GetPreviousVendorPrice(vendorId, pricelistdate), xml)
+            Return xml
+        End Function
+
         Private Shared Function List(ByVal values() As Integer) As String
             If values Is Nothing Then Return Nothing
             Return String.Join(",", values)
