@@ -2,7 +2,8 @@
 # Starts a workstation: the SQL Server stand-in and the central web services stand-in, then WicApploader, which starts
 # WicSessionManager (the login, then the tray) and the requested program. A clinic works offline against its local
 # database; a state office (mode "state") works online through the web services on the central database.
-# Usage: ./start.sh [program.exe [mode]]   (default ParticipantList.exe clinic; e.g. ./start.sh VendorList.exe state)
+# Usage: ./start.sh [program.exe [argument...]]   (default ParticipantList.exe clinic; e.g. ./start.sh VendorList.exe state,
+# ./start.sh MasterCalendar.exe 000 state: the program's arguments, the session's mode among them)
 set -euo pipefail
 cd "$(dirname "$0")"
 
@@ -36,7 +37,8 @@ trap 'kill $server $services 2>/dev/null' EXIT
 for _ in $(seq 50); do grep -q listening SqlServerStandIn.log && grep -q listening WicServicesStandIn.log && break; sleep 0.2; done
 
 # WicApploader ends once it has started the program; the session manager stays in the tray until log-off.
-run="mono WicApploader.exe ${1:-ParticipantList.exe} ${2:-clinic}; while pgrep -f '[W]icSessionManager[.]exe' >/dev/null; do sleep 1; done"
+args="${*:2}"
+run="mono WicApploader.exe ${1:-ParticipantList.exe} ${args:-clinic}; while pgrep -f '[W]icSessionManager[.]exe' >/dev/null; do sleep 1; done"
 if [ -n "${DISPLAY:-}" ]; then
     bash -c "$run"
 else

@@ -717,9 +717,10 @@ INSERT INTO PRIORITYPERWICSTATUS (WICSTATUS, PRIORITY) VALUES ('C', '3');
 INSERT INTO PRIORITYPERWICSTATUS (WICSTATUS, PRIORITY) VALUES ('C', '5');
 
 -- COUNTY, LEGALMUNICIPALITY, LOCALMUNICIPALITY, V_COUNTYCITYBYZIP: the county and city of the clinic's ZIP codes (the address drop-downs);
--- the audit dates of a county, a municipality and a city by ZIP are read into their Date properties.
-INSERT INTO COUNTY (COUNTYCD, NAME, FIPSCODE, STATECD, CREATEDTTM, MODIFYDTTM) VALUES ('001', 'Capital County', '001', 'ZZ', '2024-01-01', '2024-01-01');
-INSERT INTO COUNTY (COUNTYCD, NAME, FIPSCODE, STATECD, CREATEDTTM, MODIFYDTTM) VALUES ('002', 'River County', '003', 'ZZ', '2024-01-01', '2024-01-01');
+-- the audit dates of a county, a municipality and a city by ZIP are read into their Date properties; a county carries its
+-- audit users too (053 LocalReferenceData.SetProperties sets every mapped column of a County).
+INSERT INTO COUNTY (COUNTYCD, NAME, FIPSCODE, STATECD, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM) VALUES ('001', 'Capital County', '001', 'ZZ', 'SYSTEM', '2024-01-01', 'SYSTEM', '2024-01-01');
+INSERT INTO COUNTY (COUNTYCD, NAME, FIPSCODE, STATECD, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM) VALUES ('002', 'River County', '003', 'ZZ', 'SYSTEM', '2024-01-01', 'SYSTEM', '2024-01-01');
 INSERT INTO LEGALMUNICIPALITY (LEGALMUNICIPALITYID, COUNTYCD, NAME, MUNICIPALITYFIPSCODE, CREATEDTTM, MODIFYDTTM) VALUES ('0001', '001', 'Capital City', '00100', '2024-01-01', '2024-01-01');
 INSERT INTO LEGALMUNICIPALITY (LEGALMUNICIPALITYID, COUNTYCD, NAME, MUNICIPALITYFIPSCODE, CREATEDTTM, MODIFYDTTM) VALUES ('0002', '002', 'Rivertown', '00200', '2024-01-01', '2024-01-01');
 INSERT INTO LOCALMUNICIPALITY (LOCALMUNICIPALITYID, LEGALMUNICIPALITYID, COUNTYCD, NAME, CREATEDTTM, MODIFYDTTM) VALUES ('0001', '0001', '001', 'Capital City', '2024-01-01', '2024-01-01');
@@ -1475,3 +1476,7 @@ INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, Tab
 INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, TableName, ColumnName, DataType, IncludeInDisplay, SortOrder, IncludeInCompare, CharacterMatchLimit, DateMatchVariance, RemoveSpacesAndSpecial, TypeOfCompare) VALUES (2, 'First Name', 'MEMBER', 'FIRSTNAME', 'String', 'Y', 2, 'Y', NULL, NULL, 'Y', 'Soundex');
 INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, TableName, ColumnName, DataType, IncludeInDisplay, SortOrder, IncludeInCompare, CharacterMatchLimit, DateMatchVariance, RemoveSpacesAndSpecial, TypeOfCompare) VALUES (1, 'Date of Birth', 'MEMBER', 'DATEOFBIRTH', 'Date', 'Y', 3, 'Y', NULL, 0, 'N', 'Exact');
 INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, TableName, ColumnName, DataType, IncludeInDisplay, SortOrder, IncludeInCompare, CharacterMatchLimit, DateMatchVariance, RemoveSpacesAndSpecial, TypeOfCompare) VALUES (22, 'Gender', 'MEMBER', 'GENDER', 'String', 'Y', 4, 'Y', NULL, NULL, 'N', 'Exact');
+
+-- DirectDistribution (001) opens on the choice of its inventory location (frmLocation, 051 InventoryManager
+-- GetInventoryLocations): the state office's store room.
+INSERT OR IGNORE INTO INVENTORYLOCATION (INVENTORYLOCATIONID, LOCATIONID, NAME, LOCATIONISCLINIC) VALUES (1, 1, 'State Office Store Room', 'N');

@@ -1,7 +1,8 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Dispatcher: what serves an operation of a service, in this order: (1) the first-commit server class that holds it
 ' (057's VendorService: its web method X or XXML),
-' (2) the business manager that the agent's offline branch of that service calls, its method of the operation's name,
+' (2) the business manager that the agent's offline branch of that service calls, its method of the operation's name
+' (or of the name that branch calls it by),
 ' (3) the stand-in's own code, the method of the operation's name in the class WicServicesStandIn.Operations.<Service>
 ' (stubs/WicServices/Operations). The parameters are read by element name into the serving method's parameter types;
 ' the answer is written as the client's proxy (057 / 053) reads it.
@@ -34,6 +35,24 @@ Namespace Global.WicServicesStandIn
             {"SystemService", {GetType(WIC.Utilities.SystemManager)}},
             {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager)}},
             {"VendorAlertService", {GetType(WIC.Vendor.VendorAlertDataManager)}}
+        }
+
+        ''' <summary>
+        ''' The operations whose agent's offline branch calls the manager's method under another name ("Service.Operation",
+        ''' that name).
+        ''' </summary>
+        Private Shared ReadOnly Renamed As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
+            {"ParticipantServices.GetHighRiskPartcipants", "GetHighRiskParticipants"},
+            {"ParticipantServices.GetHighRiskPartcipantsSummary", "GetHighRiskParticipantsSummary"},
+            {"ParticipantServices.CreatePseudoCertification", "CreatePsuedoCertification"},
+            {"ParticipantServices.GetPregnancyByStatewicid", "GetPostpartumByStatewicid"},
+            {"SystemService.IsClinicsUsedByAnotherUser", "IsClinicUsedByAnotherUser"},
+            {"CalendarServices.IsApptScheduledForDuration", "AppointmentsScheduledForResourceDateTimeDuration"},
+            {"VendorServices.GetAllUPCsWithDI", "GetAllUPCsWithADistributionID"},
+            {"VendorServices.GetSelectedVendorWithZone", "GetSelectedVendorWithZones"},
+            {"VendorServices.GetZones", "GetZone"},
+            {"VendorServices.SaveVendorZones", "SaveVendorZone"},
+            {"VendorServices.SendLetters", "SaveLettersSent"}
         }
 
         ''' <summary>The client proxies' operations by service and operation name: what the client sends and reads.</summary>
@@ -69,6 +88,7 @@ Namespace Global.WicServicesStandIn
             ' What the client sends: its proxy's parameters (a Nothing argument sends no element), else the elements.
             Dim sent As List(Of String) = If(proxy Is Nothing, arguments.Select(Function(e) e.LocalName), proxy.GetParameters().Select(Function(p) p.Name)).ToList()
             Dim method As MethodInfo = Resolve(service, operation, sent, proxy)
+            Answers.Current = service & "." & operation
             If method Is Nothing Then Throw New NotSupportedException("The web services stand-in does not serve " & service & "." & operation & ".")
 
             Dim parameters() As ParameterInfo = method.GetParameters()
@@ -149,6 +169,8 @@ Namespace Global.WicServicesStandIn
             Dim own As Type = GetType(Dispatcher).Assembly.GetType("WicServicesStandIn.Operations." & service, False, True)
             If own IsNot Nothing Then classes.Add(own)
             Dim count As Integer = sent.Count
+            Dim managerName As String = Nothing
+            If Not Renamed.TryGetValue(service & "." & operation, managerName) Then managerName = operation
             Dim fallback As MethodInfo = Nothing
             For Each c As Type In classes
                 Dim best As MethodInfo = Nothing
@@ -163,7 +185,7 @@ Namespace Global.WicServicesStandIn
                         If proxy IsNot Nothing AndAlso Not proxy.ReturnType.IsAssignableFrom(m.ReturnType) Then Continue For
                         Return m
                     End If
-                    If Not String.Equals(m.Name, operation, StringComparison.OrdinalIgnoreCase) OrElse m.DeclaringType Is GetType(Object) Then Continue For
+                    If Not String.Equals(m.Name, If(c Is own, operation, managerName), StringComparison.OrdinalIgnoreCase) OrElse m.DeclaringType Is GetType(Object) Then Continue For
                     If ps.Count(Function(p) Not p.IsOptional) > count Then Continue For
                     If best Is Nothing OrElse Math.Abs(ps.Length - count) < Math.Abs(best.GetParameters().Length - count) Then best = m
                 Next
@@ -176,7 +198,7 @@ Namespace Global.WicServicesStandIn
 
         ''' <summary>
         ''' A parameter from its element: a business object, collection or DataSet that the client sends as XML text
-        ''' (Translator / DataSetTranslator) is read from that text, anything else with XmlSerializer.
+        ''' is read from that text (Answers.FromText), anything else with XmlSerializer.
         ''' </summary>
         Private Shared Function FromWire(ByVal element As XmlElement, ByVal type As Type) As Object
             If element.GetAttribute("nil", "http://www.w3.org/2001/XMLSchema-instance") = "true" Then
@@ -196,33 +218,33 @@ Namespace Global.WicServicesStandIn
             ' The vendor windows send objects as FromObjectToXML writes them (XmlSerializer: its root declares the xsi
             ' namespace), as XML text; those are read back the same way.
             If isText AndAlso element.InnerText.Contains("xmlns:xsi=") Then Return Global.WIC.Common.Utilities.FromXMLToObject(element.InnerText, type)
-            If isText AndAlso (GetType(BusinessObject).IsAssignableFrom(type) OrElse GetType(BusinessObjectCollection).IsAssignableFrom(type)) Then
-                Dim value As Object = Activator.CreateInstance(type)
-                If element.InnerText <> "" Then
-                    Dim translator As New DRALENIA.BPDS.DataAccess.Translator()
-                    If TypeOf value Is BusinessObjectCollection Then
-                        translator.fromXML(element.InnerText, CType(value, BusinessObjectCollection))
-                    Else
-                        translator.fromXML(element.InnerText, CType(value, BusinessObject))
-                    End If
-                End If
-                Return value
+            If isText AndAlso (GetType(BusinessObject).IsAssignableFrom(type) OrElse
+                    GetType(BusinessObjectCollection).IsAssignableFrom(type) OrElse GetType(DataSet).IsAssignableFrom(type)) Then
+                Return Answers.FromText(element.InnerText, type)
             End If
-            If isText AndAlso GetType(DataSet).IsAssignableFrom(type) Then
-                Dim data As DataSet = CType(Activator.CreateInstance(type), DataSet)
-                If element.InnerText <> "" Then data.ReadXml(New StringReader(element.InnerText))
-                Return data
-            End If
-            Return Serializer(type, element.LocalName, element.NamespaceURI).Deserialize(New XmlNodeReader(element))
+            Return Serializer(type, element.LocalName, element.NamespaceURI).Deserialize(Standalone(element))
         End Function
 
         ''' <summary>
-        ''' A value as the proxy reads it: where the proxy reads XML text and the server has a DataSet, business object
-        ''' or collection, the text the client reads (as 057's VendorService answers, Converter.DataSetToXml).
+        ''' The element as a document of its own, with the namespace prefixes it uses from the envelope (a typed value's
+        ''' xsi:type="xsd:boolean" names its type by such a prefix).
         ''' </summary>
+        Private Shared Function Standalone(ByVal element As XmlElement) As XmlReader
+            Dim copy As XmlElement = CType(element.CloneNode(True), XmlElement)
+            Dim parent As XmlNode = element.ParentNode
+            While TypeOf parent Is XmlElement
+                For Each a As XmlAttribute In parent.Attributes
+                    If a.Prefix = "xmlns" AndAlso Not copy.HasAttribute(a.Name) Then copy.SetAttributeNode(CType(a.Clone(), XmlAttribute))
+                Next
+                parent = parent.ParentNode
+            End While
+            Return XmlReader.Create(New StringReader(copy.OuterXml))
+        End Function
+
+        ''' <summary>A value as the proxy reads it: where it reads text and the server has an object, Answers.ToText.</summary>
         Private Shared Function ToWire(ByVal value As Object, ByVal wire As Type) As Object
-            If value Is Nothing OrElse wire IsNot GetType(String) OrElse TypeOf value Is String Then Return value
-            Return Global.WIC.ServiceAgents.Converter.DataSetToXml(value)
+            If wire IsNot GetType(String) Then Return value
+            Return Answers.ToText(value)
         End Function
 
         Private Shared Sub WriteElement(ByVal writer As XmlWriter, ByVal name As String, ByVal ns As String, ByVal value As Object, ByVal wire As Type)

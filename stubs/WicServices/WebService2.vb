@@ -13,39 +13,19 @@ End Class
 
 Namespace Converter
 
-    ''' <summary>The answers as the clients read them (the agents' DataSet.ReadXml / Translator.fromXML).</summary>
+    ''' <summary>The answers as the clients read them (WicServicesStandIn.Answers).</summary>
     Public Module Converter
 
         ''' <summary>
-        ''' A DataSet as its XML with its schema (the clients read it with DataSet.ReadXml, also in ReadSchema mode); a
-        ''' business object or collection (what VendorManager answers) as Translator writes its response.
+        ''' The text of an answer (a DataSet, or what VendorManager answers: a business object or collection) in the
+        ''' form the callers of the operation read it.
         ''' </summary>
         Public Function DataSetToXml(ByVal data As Object) As String
-            If data Is Nothing Then Return Nothing
-            If TypeOf data Is DataTable Then Return DataTableToXML(CType(data, DataTable))
-            Dim xml As String = Nothing
-            If TypeOf data Is DataSet Then
-                Using text As New StringWriter()
-                    CType(data, DataSet).WriteXml(text, XmlWriteMode.WriteSchema)
-                    xml = text.ToString()
-                End Using
-            Else
-                Try
-                    Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(data, xml)
-                Catch
-                    ' An object the Translator cannot write (a VendorInfo holds typed DataSets) as FromObjectToXML
-                    ' writes it, which its callers (WIC.Common.Utilities.FromXMLToObject) read.
-                    xml = Global.WIC.Common.Utilities.FromObjectToXML(data)
-                End Try
-            End If
-            Return xml
+            Return Global.WicServicesStandIn.Answers.ToText(data)
         End Function
 
-        ''' <summary>One table as the XML of a DataSet that holds a copy of it.</summary>
         Public Function DataTableToXML(ByVal table As DataTable) As String
-            Dim data As New DataSet()
-            data.Tables.Add(table.Copy())
-            Return DataSetToXml(data)
+            Return Global.WicServicesStandIn.Answers.ToText(table)
         End Function
 
     End Module

@@ -1,0 +1,86 @@
+' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
+' Answers: the XML text an operation that answers a String gives back, in the form its callers read it.
+
+Imports System.Xml.Serialization
+
+Namespace Global.WicServicesStandIn
+
+    Public Module Answers
+
+        ''' <summary>
+        ''' The operations whose callers read the text with XmlSerializer (WIC.Common.Utilities.FromXMLToObject) and
+        ''' send objects as its text (FromObjectToXML). Every other text answer is written as the callers read it with
+        ''' Translator (ReadXMLResponse / fromXML), a DataSet's as DataSet.ReadXml reads it.
+        ''' </summary>
+        Public ReadOnly XmlSerialized As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
+            "VendorServices.GetCorporateParent", "VendorServices.GetCorporateParents",
+            "VendorServices.GetCorporateParentsByHeadquartersID", "VendorServices.GetCorporateVendors",
+            "VendorServices.GetOwner", "VendorServices.GetOwners", "VendorServices.GetVendor",
+            "VendorServices.GetVendorInfo", "VendorServices.SaveVendorInfo", "VendorServices.SaveCorporateParent",
+            "VendorServices.SaveOwner", "VendorServices.SaveOwners", "VendorServices.ReassessPeerGroups",
+            "VendorServices.GetReturnedComplianceBuyChecksBySerialNo", "VendorServices.GetAllVendors_Report",
+            "VendorServices.ViolationIsAssigned",
+            "SystemService.GetAddressesAndContactsDataSet", "SystemService.GetAddressesAndContactsDataSetByContactType",
+            "SystemService.SaveAddressesAndContacts", "SystemService.LookupAddress", "SystemService.LookupContacts",
+            "SystemService.GetVendorContactDataByCrossRefID", "SystemService.IsClinicOnline",
+            "SystemService.SaveCommunicationData",
+            "ParticipantServices.LoadUnduplicatedReportedParticipantData",
+            "DataSyncServicesMIMETO.CheckoutGetLastByMACAddress", "DataSyncServicesMIMETO.CheckoutGetLastByMachineName",
+            "DataSyncServicesMIMETO.GetDBInfo", "DataSyncServicesMIMETO.GetOverallMetrics",
+            "DataSyncServicesMIMETO.MIMETO_ClinicsGetAll", "DataSyncServicesMIMETO.MIMETO_ClinicsGetAllByAgencyIDServiceSiteID",
+            "DataSyncServicesMIMETO.MIMETO_ClinicsLoadByID", "DataSyncServicesMIMETO.MIMETO_DownloadSettingsGetAll",
+            "DataSyncServicesMIMETO.MIMETO_DownloadSettingsLoadByID", "DataSyncServicesMIMETO.MIMETO_MachineRegistrationGet",
+            "DataSyncServicesMIMETO.MIMETO_SkeletonsForSelectedClinicGetBySelectedClinicID"
+        }
+
+        ''' <summary>The operation the calling thread answers ("Service.Operation").</summary>
+        <ThreadStatic> Public Current As String
+
+        ''' <summary>A value as the text the callers of the current operation read.</summary>
+        Public Function ToText(ByVal value As Object) As String
+            If value Is Nothing OrElse TypeOf value Is String Then Return CStr(value)
+            If XmlSerialized.Contains(If(Current, "")) Then Return WIC.Common.Utilities.FromObjectToXML(value)
+            Dim xml As String = Nothing
+            If TypeOf value Is DataTable Then
+                ' One table as the XML of a DataSet that holds a copy of it.
+                Dim data As New DataSet()
+                data.Tables.Add(CType(value, DataTable).Copy())
+                value = data
+            End If
+            If TypeOf value Is DataSet Then
+                Using text As New StringWriter()
+                    CType(value, DataSet).WriteXml(text, XmlWriteMode.WriteSchema)
+                    xml = text.ToString()
+                End Using
+            Else
+                Try
+                    Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(value, xml)
+                Catch
+                    ' An object the Translator cannot write (a VendorInfo holds typed DataSets) as FromObjectToXML
+                    ' writes it, which its callers (WIC.Common.Utilities.FromXMLToObject) read.
+                    xml = WIC.Common.Utilities.FromObjectToXML(value)
+                End Try
+            End If
+            Return xml
+        End Function
+
+        ''' <summary>
+        ''' A value of the type from the text a caller sent: written by Translator (a business object or collection) or
+        ''' as a DataSet's XML (what FromObjectToXML writes the Dispatcher reads with FromXMLToObject).
+        ''' </summary>
+        Public Function FromText(ByVal text As String, ByVal type As Type) As Object
+            Dim value As Object = Activator.CreateInstance(type)
+            If text = "" Then Return value
+            If TypeOf value Is DataSet Then
+                CType(value, DataSet).ReadXml(New StringReader(text))
+            ElseIf TypeOf value Is DRALENIA.BPDS.BusinessObjectCollection Then
+                Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(text, CType(value, DRALENIA.BPDS.BusinessObjectCollection))
+            Else
+                Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(text, CType(value, DRALENIA.BPDS.BusinessObject))
+            End If
+            Return value
+        End Function
+
+    End Module
+
+End Namespace
