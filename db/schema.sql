@@ -11246,3 +11246,23 @@ CREATE TABLE BatchIssue (
     ModifyUserID varchar(20) NULL,
     ModifyDttm datetime NULL
 );
+
+-- ======== ReportGenerator (023): the SQL Server catalogue that 022 SystemManager.GetTables / GetTableFields read
+-- sysobjects: each table (xtype 'U') and view ('V'), its id its name; syscolumns: each column of the tables, its type name
+-- (xtype, the name systypes gives it), its length (the n of varchar(n), else the type's size), precision and scale.
+CREATE VIEW sysobjects AS
+SELECT name AS name, name AS id, CASE type WHEN 'table' THEN 'U' ELSE 'V' END AS xtype
+FROM sqlite_master WHERE type IN ('table', 'view');
+
+CREATE VIEW syscolumns AS
+SELECT c.name AS name, m.name AS id,
+       lower(trim(CASE WHEN instr(c.type, '(') > 0 THEN substr(c.type, 1, instr(c.type, '(') - 1) ELSE c.type END)) AS xtype,
+       CASE WHEN instr(c.type, '(') > 0 THEN CAST(substr(c.type, instr(c.type, '(') + 1) AS int)
+            WHEN lower(c.type) IN ('datetime', 'bigint', 'float', 'money') THEN 8
+            WHEN lower(c.type) = 'bit' THEN 1 WHEN lower(c.type) = 'smallint' THEN 2 ELSE 4 END AS length,
+       CASE WHEN instr(c.type, '(') > 0 THEN CAST(substr(c.type, instr(c.type, '(') + 1) AS int) END AS prec,
+       CASE WHEN instr(c.type, ',') > 0 THEN CAST(substr(c.type, instr(c.type, ',') + 1) AS int) END AS scale
+FROM sqlite_master m, pragma_table_info(m.name) c WHERE m.type = 'table';
+
+CREATE VIEW systypes AS
+SELECT DISTINCT xtype AS xtype, xtype AS name FROM syscolumns;

@@ -193,6 +193,9 @@ Namespace Global.WicServicesStandIn
                 If best IsNot Nothing AndAlso best.GetParameters().Length >= count Then Return best
                 If fallback Is Nothing Then fallback = best
             Next
+            ' An operation sent under another name than its proxy method's (GetResourceSchedulesForDate, the proxy's
+            ' GetResourceSchedules) is served by a method of the proxy method's name.
+            If fallback Is Nothing AndAlso proxy IsNot Nothing AndAlso Not String.Equals(proxy.Name, operation, StringComparison.OrdinalIgnoreCase) Then Return Resolve(service, proxy.Name, sent, proxy)
             Return fallback
         End Function
 

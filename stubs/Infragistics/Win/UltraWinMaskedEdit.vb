@@ -259,7 +259,7 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
                 Select Case mEditAs
                     Case EditAsType.Date, EditAsType.DateTime, EditAsType.Time
                         Return True
-                    Case EditAsType.AutoDetect, EditAsType.UseSpecifiedMask
+                    Case EditAsType.AutoDetect
                         Return mKind = MaskKind.Date OrElse mKind = MaskKind.Time
                 End Select
                 Return False
@@ -372,7 +372,8 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
                     If DateTime.TryParse(t, dt) Then Return dt
                     Return DBNull.Value
                 End If
-                Return GetText(DataMode)
+                ' A time mask edited as text (EditAs String or UseSpecifiedMask) gives the time as shown, "09:30 AM".
+                Return If(mKind = MaskKind.Time, GetText(MaskMode.IncludeLiterals), GetText(DataMode))
             End Get
             Set(ByVal v As Object)
                 If v Is Nothing OrElse TypeOf v Is DBNull Then

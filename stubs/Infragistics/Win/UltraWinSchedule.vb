@@ -551,6 +551,8 @@ Namespace Infragistics.Win.UltraWinSchedule
         Private mNullDateLabel As String = ""
         Private mReadOnly As Boolean
         Private mSettingValue As Boolean
+        ''' <summary>True while the drop-down calendar is open: a date picked there fills an empty box.</summary>
+        Private mDroppedDown As Boolean
         Private ReadOnly mAppearance As AppearanceHolder
 
         Public Event BeforeDropDown As CancelEventHandler
@@ -643,6 +645,7 @@ Namespace Infragistics.Win.UltraWinSchedule
             Else
                 MyBase.CustomFormat = mFormat
             End If
+            Invalidate()
         End Sub
 
         ''' <summary>The date, or DBNull when empty. Nothing, DBNull and "" empty it.</summary>
@@ -714,7 +717,7 @@ Namespace Infragistics.Win.UltraWinSchedule
         End Sub
 
         Protected Overrides Sub OnValueChanged(ByVal e As EventArgs)
-            If Not mSettingValue AndAlso mIsNull AndAlso Focused Then
+            If Not mSettingValue AndAlso mIsNull AndAlso (Focused OrElse mDroppedDown) Then
                 mIsNull = False
                 mOutside = Nothing
                 ShowFormat()
@@ -749,6 +752,7 @@ Namespace Infragistics.Win.UltraWinSchedule
         End Sub
 
         Protected Overrides Sub OnDropDown(ByVal e As EventArgs)
+            mDroppedDown = True
             Dim c As New CancelEventArgs()
             OnBeforeDropDown(c)
             MyBase.OnDropDown(e)
@@ -756,6 +760,7 @@ Namespace Infragistics.Win.UltraWinSchedule
         End Sub
 
         Protected Overrides Sub OnCloseUp(ByVal e As EventArgs)
+            mDroppedDown = False
             MyBase.OnCloseUp(e)
             If mReadOnly Then Return
             TakeInput()

@@ -1,0 +1,75 @@
+' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
+' Operations.CalendarServices: the calendar service's operations that no manager method serves, written from their
+' callers (018 MasterCalendar's windows), on the central database through 043's calendar classes.
+
+Imports DRALENIA.BPDS.DataAccess
+Imports WIC.Calendar
+Imports WIC.Common
+
+Namespace Global.WicServicesStandIn.Operations
+
+    Public Class CalendarServices
+        Inherits WIC.Common.BusinessManagerBase
+
+        ''' <summary>
+        ''' 018 frmDefineBusinessDays: a business day on each date of the range in the weeks and days selected that is no
+        ''' holiday and has none yet (as CalendarManager.ReplicateBusinessDay makes them); a log line a date.
+        ''' </summary>
+        Public Function SaveBusinessDays(ByVal agencyId As String, ByVal clinicId As String, ByVal startDate As Date, ByVal endDate As Date, ByVal selectedDays As String, ByVal selectedWeeks As String) As Log
+            Dim manager As New CalendarManager()
+            Dim resources As New ResourceManager()
+            Dim masters As ScheduleMasters = manager.GetScheduleMasters(agencyId, clinicId, startDate, endDate)
+            Dim log As New Log()
+            Dim defined As Integer = 0
+            Dim day As Date = startDate.Date
+            While day <= endDate.Date
+                If CalendarUtils.IsQualifyingDay(day, selectedWeeks, selectedDays) Then
+                    Dim onDay As New Filters()
+                    onDay.Add(New Filter("HolidayDate", OperatorType.Equal, day), ComparerType.Equals)
+                    Dim message As Integer
+                    If masters.Holidays.Contains(onDay) Then
+                        message = 20004
+                    Else
+                        onDay = New Filters()
+                        onDay.Add(New Filter("BusinessDate", OperatorType.Equal, day), ComparerType.Equals)
+                        If masters.BusinessDays.Contains(onDay) Then
+                            message = 20005
+                        Else
+                            Dim businessDay As New BusinessDay()
+                            businessDay.AgencyId = agencyId
+                            businessDay.ClinicId = clinicId
+                            businessDay.BusinessDate = day
+                            manager.SaveBusinessDay(businessDay)
+                            defined += 1
+                            message = 20017
+                        End If
+                    End If
+                    Dim item As New LogItem()
+                    item.EventText = day.ToShortDateString() & "-" & resources.GetString(message)
+                    log.Add(item)
+                End If
+                day = day.AddDays(1)
+            End While
+            Dim summary As New LogItem()
+            summary.EventText = defined & " business days defined from " & startDate.ToShortDateString() & " to " & endDate.ToShortDateString() & "."
+            log.Add(summary)
+            Return log
+        End Function
+
+        ''' <summary>018 frmToggleDayAsHoliday, Apply to Agency: the date a holiday of each clinic given.</summary>
+        Public Sub SaveHolidays(ByVal agencyId As String, ByVal clinics() As Object, ByVal holidayDate As Date, ByVal description As String)
+            Dim manager As New CalendarManager()
+            For Each clinic As Object In clinics
+                Dim holiday As New Holiday()
+                holiday.AgencyId = agencyId
+                ' A clinic id comes as the text of its element (XmlNode() when the client sent no type with it).
+                holiday.ClinicId = If(TypeOf clinic Is XmlNode(), String.Concat(CType(clinic, XmlNode()).OfType(Of XmlText)().Select(Function(n) n.Value)), CStr(clinic))
+                holiday.HolidayDate = holidayDate
+                holiday.Description = description
+                manager.SaveHoliday(holiday)
+            Next
+        End Sub
+
+    End Class
+
+End Namespace
