@@ -1504,18 +1504,6 @@ CREATE TABLE V_CLINIC_DETAIL_CALENDAR (
     ClinicName varchar(50) NULL
 );
 
--- V_GROUPCLASS_CALENDAR (a view in the product; a table here): WIC/Calendar/Mapping/GroupClassCalendarListItemMapping.vb
-CREATE TABLE V_GROUPCLASS_CALENDAR (
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    AGENCYNAME varchar(56) NULL,
-    SERVICESITENAME varchar(56) NULL,
-    CLASSDATE datetime NULL,
-    CLASSTIME varchar(4) NULL,
-    RESOURCENAME varchar(50) NULL,
-    TOPIC varchar(50) NULL
-);
-
 -- V_GROUPCLASS_ROSTER (a view in the product; a table here): WIC/Calendar/Mapping/GroupClassRosterListItemMapping.vb
 CREATE TABLE V_GROUPCLASS_ROSTER (
     ClassScheduleId int NULL,
@@ -1563,16 +1551,6 @@ CREATE TABLE V_KEPT_VS_MISSED_APPOINTMENT (
     AppointmentMissed int NULL,
     ConfirmedAppointmentKept int NULL,
     ConfirmedAppointmentMissed int NULL
-);
-
--- V_MASTER_CALENDAR (a view in the product; a table here): WIC/Calendar/Mapping/MasterCalendarListItemMapping.vb
-CREATE TABLE V_MASTER_CALENDAR (
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    DATE datetime NULL,
-    DAYDESCRIPTION varchar(50) NULL,
-    AgencyName varchar(50) NULL,
-    ClinicName varchar(50) NULL
 );
 
 -- V_NOSHOW_APPOINTMENTS (a view in the product; a table here): WIC/Calendar/Mapping/NoShowAppointmentListItemMapping.designer.vb
@@ -11266,3 +11244,27 @@ FROM sqlite_master m, pragma_table_info(m.name) c WHERE m.type = 'table';
 
 CREATE VIEW systypes AS
 SELECT DISTINCT xtype AS xtype, xtype AS name FROM syscolumns;
+
+-- ======== MasterCalendar (018): the calendars it prints (after the tables they read)
+-- V_GROUPCLASS_CALENDAR: WIC/Calendar/Mapping/GroupClassCalendarListItemMapping.vb (018 frmPrintClinicClassCalendar
+-- through CalendarManager.GetGroupClassCalendarList): each group class scheduled, with its agency and clinic
+-- ("010 - Central Agency"), its resource's name and its class type's topic.
+CREATE VIEW V_GROUPCLASS_CALENDAR AS
+SELECT cs.AGENCYID AS AGENCYID, cs.SERVICESITEID AS SERVICESITEID,
+       a.AGENCYID || ' - ' || COALESCE(a.NAME, '') AS AGENCYNAME,
+       s.SERVICESITEID || ' - ' || COALESCE(s.SERVICESITENAME, '') AS SERVICESITENAME,
+       cs.CLASSDATE AS CLASSDATE, cs.CLASSTIME AS CLASSTIME, r.NAME AS RESOURCENAME, t.TOPIC AS TOPIC
+FROM CLASSSCHEDULE cs
+LEFT JOIN AGENCY a ON a.AGENCYID = cs.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = cs.AGENCYID AND s.SERVICESITEID = cs.SERVICESITEID
+LEFT JOIN APPOINTMENTRESOURCE r ON r.APPOINTMENTRESOURCEID = cs.APPOINTMENTRESOURCEID
+LEFT JOIN CLASSTYPE t ON t.CLASSTYPEID = cs.CLASSTYPEID;
+
+-- V_MASTER_CALENDAR: WIC/Calendar/Mapping/MasterCalendarListItemMapping.vb (018 frmPrintMasterCalendar): each holiday
+-- of a clinic, with the agency's and the clinic's names.
+CREATE VIEW V_MASTER_CALENDAR AS
+SELECT h.AGENCYID AS AGENCYID, h.SERVICESITEID AS SERVICESITEID, h.HOLIDAYDATE AS DATE, h.DESCRIPTION AS DAYDESCRIPTION,
+       a.NAME AS AgencyName, s.SERVICESITENAME AS ClinicName
+FROM HOLIDAY h
+LEFT JOIN AGENCY a ON a.AGENCYID = h.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = h.AGENCYID AND s.SERVICESITEID = h.SERVICESITEID;

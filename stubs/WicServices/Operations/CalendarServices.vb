@@ -70,6 +70,26 @@ Namespace Global.WicServicesStandIn.Operations
             Next
         End Sub
 
+        ''' <summary>018 frmPrintMasterCalendar: the holidays of the agency's clinics from the start date to the end date.</summary>
+        Public Function GetMasterCalendarList(ByVal agencyId As String, ByVal startDate As Date, ByVal endDate As Date) As MasterCalendarListItems
+            Dim filters As New Filters()
+            filters.Add(New Filter("AgencyId", OperatorType.Equal, agencyId), ComparerType.And_)
+            filters.Add(New Filter("Date", OperatorType.Greater_Than_Equal_To, startDate), ComparerType.And_)
+            filters.Add(New Filter("Date", OperatorType.Less_Than_Equal_To, endDate), ComparerType.And_)
+            Dim items As New MasterCalendarListItems()
+            DBHelper.Search(Mapping.MasterCalendarListItemMapping.GetMappings(), items, filters)
+            Return items
+        End Function
+
+        ''' <summary>
+        ''' 018 frmPrintClinicCalendar: the clinic detail calendar of 043's ClinicDetail (its resources' hours, the
+        ''' appointment types and the days); the empty data set where the clinics have nothing in those dates.
+        ''' </summary>
+        Public Function GetCalendarClinicDetail(ByVal agencyId As String, ByVal clinicId As String, ByVal startDate As String, ByVal endDate As String) As dsClinicDetail
+            Dim detail As New dsClinicDetail()
+            Return If(New ClinicDetail(detail).GetCalendarClinicDetail(agencyId, clinicId, startDate, endDate), detail)
+        End Function
+
     End Class
 
 End Namespace

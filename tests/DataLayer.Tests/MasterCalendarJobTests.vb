@@ -1,0 +1,41 @@
+Imports System.Data
+Imports WIC.ServiceAgents
+
+''' <summary>MasterCalendar's jobs (M1, M4) as its windows call the calendar service, on the web services stand-in.</summary>
+Public Class MasterCalendarJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+    ' A Monday two years on, past the business days of the shipped data.
+    Private ReadOnly mMonday As Date = Today.AddYears(2).AddDays(7 - CInt(Today.AddYears(2).DayOfWeek) + 1)
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    <Fact>
+    Public Sub BusinessDaysAreDefinedOnTheDaysSelectedButNotOnAHoliday()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO HOLIDAY (AGENCYID, SERVICESITEID, HOLIDAYDATE, DESCRIPTION) VALUES ('010', '011', '" & mMonday.AddDays(1).ToString("yyyy-MM-dd") & "', 'Founders Day')")
+
+        Dim answer As String = ServiceInstance.CalendarServices.SaveBusinessDays("010", "011", mMonday, mMonday.AddDays(6), "1,2,3", "1,2,3,4,5")
+
+        Dim days As New WIC.Calendar.BusinessDays()
+        Call New Translator().fromXML(ServiceInstance.CalendarServices.GetBusinessDays("010", "011", mMonday, mMonday.AddDays(6)), CType(days, BusinessObjectCollection))
+        Assert.Equal({mMonday, mMonday.AddDays(2)}, days.Cast(Of WIC.Calendar.BusinessDay)().Select(Function(d) d.BusinessDate.Date).OrderBy(Function(d) d))
+        Assert.Contains("2 business days defined", answer)
+    End Sub
+
+    <Fact>
+    Public Sub TheClinicDetailCalendarListsEachResourcesHoursAndEveryDayOfTheRange()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO RESOURCESCHEDULE (AGENCYID, SERVICESITEID, APPOINTMENTRESOURCEID, AVAILABILITYDATE, STARTTIME, ENDTIME, AVAILABILITYCOLUMNS) VALUES ('010', '011', 2, '" & mMonday.ToString("yyyy-MM-dd") & "', '0900', '1200', 1)")
+
+        Dim detail As New WIC.Calendar.dsClinicDetail()
+        detail.ReadXml(New IO.StringReader(ServiceInstance.CalendarServices.GetCalendarClinicDetail("010", "000,011", mMonday.ToShortDateString(), mMonday.AddDays(6).ToShortDateString())))
+
+        Dim hours As DataRow = detail.ClinicDetail.Rows.Cast(Of DataRow)().Single()
+        Assert.Equal({"Nutritionist", "0900", "1200", "Central Clinic"}, {hours("NAME"), hours("STARTTIME"), hours("ENDTIME"), hours("SERVICESITENAME")})
+        Assert.Equal(7, detail.CalendarDates.Rows.Count)
+    End Sub
+
+End Class
