@@ -91,9 +91,7 @@ Public Class MasterCalendarReportMapping
         FieldMappings(1) = New WIC.Reporting.TTXFieldMapping("ClinicName", "ClinicName")
         FieldMappings(2) = New WIC.Reporting.TTXFieldMapping("AgencyId", "AgencyId")
         FieldMappings(3) = New WIC.Reporting.TTXFieldMapping("AgencyName", "AgencyName")
-        ' The only entry whose two names differ: BusinessDate on one side is paired with Date on
-        ' the other.
-        FieldMappings(4) = New WIC.Reporting.TTXFieldMapping("BusinessDate", "Date")
+        FieldMappings(4) = New WIC.Reporting.TTXFieldMapping("Date", "Date")
         FieldMappings(5) = New WIC.Reporting.TTXFieldMapping("HolidayDescription", "HolidayDescription")
 
         TTXFieldMappings = FieldMappings
