@@ -225,6 +225,12 @@ Namespace Global.WicServicesStandIn
                     GetType(BusinessObjectCollection).IsAssignableFrom(type) OrElse GetType(DataSet).IsAssignableFrom(type)) Then
                 Return Answers.FromText(element.InnerText, type)
             End If
+            ' Any other object the agent writes with Translator.toXML (NonWicWomanInfantInfo) is read with its fromXML.
+            If isText AndAlso type.IsClass AndAlso element.InnerText.StartsWith("<") Then
+                Dim value As Object = Activator.CreateInstance(type)
+                Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(element.InnerText, value)
+                Return value
+            End If
             Return Serializer(type, element.LocalName, element.NamespaceURI).Deserialize(Standalone(element))
         End Function
 

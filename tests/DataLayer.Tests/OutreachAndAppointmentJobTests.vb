@@ -78,3 +78,30 @@ Public Class MissedAppointmentJobTests
     End Sub
 
 End Class
+
+''' <summary>N1 as NonWicWomanList runs it, online: the woman and her infant go through the web services stand-in.</summary>
+Public Class OutreachWomanOnlineJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Public Sub New(services As WebServicesStandIn)
+        services.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    <Fact>
+    Public Sub AWomanSavedOnlineComesBackWithHerIdAndInfantAndIsFoundByName()
+        Dim info As New NonWicWomanInfantInfo
+        info.InstantiateMembers()
+        info.Woman.LastName = "LOPEZ" : info.Woman.FirstName = "ANA" : info.Woman.MiddleInitial = ""
+        info.Woman.Address = "7 OAK LANE" : info.Woman.City = "CAPITAL CITY" : info.Woman.State = "ZZ" : info.Woman.ZipCode = "99002" : info.Woman.Telephone = "5550123"
+        Dim infant As New NonWicInfant
+        infant.LastName = "LOPEZ" : infant.FirstName = "MIA" : infant.MiddleInitial = "" : infant.DateOfBirth = Today.AddMonths(-1)
+        info.Infants.Add(infant)
+
+        Dim saved = Instance.NonWicServicesAgent().SaveNonWicWomanInfantInfo(info)
+
+        Assert.NotEqual(0, saved.NonWicWomanId)
+        Dim found = Instance.NonWicServicesAgent().GetNonWicWomen("ANA", "LOP", "", "", "", "", "", "").Cast(Of NonWicWomanInfantListItem)().Single()
+        Assert.Equal({saved.NonWicWomanId.ToString(), "MIA"}, {found.NonWicWomanId.ToString(), found.InfantFirstName})
+    End Sub
+
+End Class
