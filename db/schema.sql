@@ -11235,11 +11235,11 @@ FROM sqlite_master WHERE type IN ('table', 'view');
 CREATE VIEW syscolumns AS
 SELECT c.name AS name, m.name AS id,
        lower(trim(CASE WHEN instr(c.type, '(') > 0 THEN substr(c.type, 1, instr(c.type, '(') - 1) ELSE c.type END)) AS xtype,
-       CASE WHEN instr(c.type, '(') > 0 THEN CAST(substr(c.type, instr(c.type, '(') + 1) AS int)
+       CASE WHEN instr(c.type, '(') > 0 THEN CAST(substr(c.type, instr(c.type, '(') + 1, instr(replace(c.type, ',', ')'), ')') - instr(c.type, '(') - 1) AS int)
             WHEN lower(c.type) IN ('datetime', 'bigint', 'float', 'money') THEN 8
             WHEN lower(c.type) = 'bit' THEN 1 WHEN lower(c.type) = 'smallint' THEN 2 ELSE 4 END AS length,
-       CASE WHEN instr(c.type, '(') > 0 THEN CAST(substr(c.type, instr(c.type, '(') + 1) AS int) END AS prec,
-       CASE WHEN instr(c.type, ',') > 0 THEN CAST(substr(c.type, instr(c.type, ',') + 1) AS int) END AS scale
+       CASE WHEN instr(c.type, '(') > 0 THEN CAST(substr(c.type, instr(c.type, '(') + 1, instr(replace(c.type, ',', ')'), ')') - instr(c.type, '(') - 1) AS int) END AS prec,
+       CASE WHEN instr(c.type, ',') > 0 THEN CAST(substr(c.type, instr(c.type, ',') + 1, instr(c.type, ')') - instr(c.type, ',') - 1) AS int) END AS scale
 FROM sqlite_master m, pragma_table_info(m.name) c WHERE m.type = 'table';
 
 CREATE VIEW systypes AS
