@@ -44,11 +44,11 @@ Public Class ctlReportDestination
     Private Const VendorCaption As String = "Vendor"
     Private Const VendorKey As String = "VENDORID"
     Private Const FiscalCaption As String = "Fiscal"
-    Private Const FiscalKey As String = "FUND_ID"
+    Private Const FiscalKey As String = "FUNDID"
     Private Const RebateCaption As String = "Rebate"
-    Private Const RebateKey As String = "SUPPLIER_ID"
+    Private Const RebateKey As String = "SUPPLIERID"
     Private Const JournalCaption As String = "Journal"
-    Private Const JournalKey As String = "JRNL_ID"
+    Private Const JournalKey As String = "JRNLID"
     Private Const ParticipantCaption As String = "Participant"
     Private Const ParticipantKey As String = "STATEWICID"
     Private Const HouseholdCaption As String = "Household"
@@ -982,7 +982,8 @@ Public Class ctlReportDestination
             prgStatus.Value = 10
             mDocument = LoadDocument()
             prgStatus.Value = 75
-            mDocument.DefaultPageSettings = mPageSettings
+            ' Under Mono a document given no page settings keeps none (on .NET it takes new ones), as Send to Printer.
+            If Not (mPageSettings Is Nothing) Then mDocument.DefaultPageSettings = mPageSettings
             Dim printPreviewDialog As New System.Windows.Forms.PrintPreviewDialog
             printPreviewDialog.Document = mDocument
             printPreviewDialog.Text = "Print Preview"
