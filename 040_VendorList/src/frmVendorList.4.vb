@@ -562,7 +562,7 @@ Partial Public Class frmVendorList
         Me.tbbCommon.Buttons.AddRange(New System.Windows.Forms.ToolBarButton() {Me.tbbVendorReports, Me.tbbSystemTools, Me.tbbTelephoneCall, Me.tbbExitVendorApp, Me.tbbCreateNewApplicant, Me.tbbOpenVendorFolder})
         Me.tbbCommon.ButtonSize = New System.Drawing.Size(24, 24)
         Me.tbbCommon.Divider = False
-        Me.tbbCommon.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tbbCommon.Dock = System.Windows.Forms.DockStyle.Top
         Me.tbbCommon.DropDownArrows = True
         Me.tbbCommon.Location = New System.Drawing.Point(0, 0)
         Me.tbbCommon.Name = "tbbCommon"
