@@ -341,8 +341,10 @@ Private Sub DataGrid_Invalidated(ByVal sender As Object, ByVal e As System.Windo
                             ' Only when every column is read-only is the current cell's row
                             ' re-selected, keeping the whole row highlighted; each pass raises
                             ' SelectionChanged. It is done once the grid's own work is over:
-                            ' Mono's grid repaints rows while it walks its selected rows.
-                            Me.BeginInvoke(New Action(Of Integer)(AddressOf SelectRow), Me.CurrentCell.RowNumber)
+                            ' Mono's grid repaints rows while it walks its selected rows. The row is
+                            ' the current one when it runs: a row taken earlier would select back a
+                            ' row the user has left, and the two would select each other without end.
+                            Me.BeginInvoke(New MethodInvoker(Sub() SelectRow(Me.CurrentCell.RowNumber)))
                         End If
                     Else
                         'nothing to select
