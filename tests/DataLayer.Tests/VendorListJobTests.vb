@@ -41,14 +41,20 @@ Public Class VendorListJobTests
     <Fact>
     Public Sub AVendorsAlertIsShownFromItsActiveDate()
         mServer.NewHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('000211', 'Alert Grocery', '3')")
+        Dim before = Threading.Thread.CurrentPrincipal
         Threading.Thread.CurrentPrincipal = New Security.Principal.GenericPrincipal(New Security.Principal.GenericIdentity("clinic1"), Nothing)
         Dim due As New VendorAlerts.Alert.Data("000211") With {.ActiveDate = Date.Today.AddDays(-1).ToString("MM/dd/yyyy"), .AlertType = 1, .IsHidden = "N", .Description = "Check the scale"}
         Dim later As New VendorAlerts.Alert.Data("000211") With {.ActiveDate = Date.Today.AddDays(5).ToString("MM/dd/yyyy"), .AlertType = 1, .IsHidden = "N", .Description = "Renewal visit"}
-        due.AlertID = VendorAlerts.Alert.Add(due)
-        later.AlertID = VendorAlerts.Alert.Add(later)
-
-        Dim shown = VendorAlerts.Alert.GetOverdueAlertData("000211", Nothing)
-        VendorAlerts.Alert.Remove(later)
+        Dim shown As System.Data.DataTable
+        Try
+            due.AlertID = VendorAlerts.Alert.Add(due)
+            later.AlertID = VendorAlerts.Alert.Add(later)
+            shown = VendorAlerts.Alert.GetOverdueAlertData("000211", Nothing)
+            VendorAlerts.Alert.Remove(later)
+        Finally
+            ' Other tests of this thread read the session's staff member from the principal.
+            Threading.Thread.CurrentPrincipal = before
+        End Try
 
         Assert.Equal("Check the scale", shown.Rows(0)("Description"))
         Assert.Equal(1, shown.Rows.Count)
