@@ -348,8 +348,12 @@ Friend Class Engine
                     Return rows
                 End If
                 Dim names(n - 1), decls(n - 1) As String
+                ' SQL Server names a column as the select list writes it, SQLite as the table declares it: a bracketed name keeps its case
+                Dim written = toks.TakeWhile(Function(t) Not (t.Kind = TK.Word AndAlso t.Text.Equals("FROM", StringComparison.OrdinalIgnoreCase))).Where(Function(t) t.Kind = TK.Quoted).Select(Function(t) t.Text.Trim(""""c)).ToList()
                 For k = 0 To n - 1
                     names(k) = r.GetName(k)
+                    Dim asWritten = written.FirstOrDefault(Function(w) w.Equals(names(k), StringComparison.OrdinalIgnoreCase))
+                    If asWritten IsNot Nothing Then names(k) = asWritten
                     ' SQL Server leaves a column without an alias unnamed; SQLite names it by its expression
                     If names(k).StartsWith("@") OrElse names(k).StartsWith("'") OrElse names(k).Contains("(") OrElse (names(k) <> "" AndAlso Char.IsDigit(names(k)(0))) Then names(k) = ""
                     Try
