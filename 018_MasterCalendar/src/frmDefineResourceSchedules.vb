@@ -88,7 +88,7 @@ Public Class frmDefineResourceSchedules
             ' Search runs these two AgencyId conditions over the full cached table. The result
             ' below replaces mAppointmentResources, so later lookups see only the filtered rows.
             lFilters.Add(New Filter("AgencyId", OperatorType.Equal, ""), ComparerType.Or)
-            lFilters.Add(New Filter("AgencyId", OperatorType.Equal, mAgencyId), ComparerType.And)
+            lFilters.Add(New Filter("AgencyId", OperatorType.Equal, mAgencyId), ComparerType.Or)
             lRefCache.GetData(LocalReferenceData.TableEnum.AppointmentResource, _
                                AppointmentResourceMapping.GetMappings, _
                                mAppointmentResources, _
