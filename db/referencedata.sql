@@ -1134,6 +1134,25 @@ INSERT INTO REBATESUPPLIER (SUPPLIERID, SUPPLIERNAME, ADDRESS1, CITY, STATECD, Z
 -- supplier added in the windows takes the next id after the ones above.
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Fund', 2);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('REBATESUPPLIER', 1);
+-- PROCESSCONTROL: the one row of the process control dates (022 SystemManager.GetProcessControlInformation; the fund,
+-- report and month-end windows, 041 RollDates) from the database's making: the month now is the current month end, the
+-- quarters, halves and years are calendar ones and federal (and state) ones beginning in October; FMYR is that fiscal year.
+INSERT INTO PROCESSCONTROL (PROCESSCONTROLID, NEXTMONTHENDDT, CURRENTMONTHENDDT, PRIORMONTHENDDT, CLOSEMONTHENDDT, CALMONTHENDDT, CALCURQTRSTARTDT, CALCURQTRSTOPDT, CALCURHALFYRSTARTDT, CALCURHALFYRSTOPDT, CALCURYRSTARTDT, CALCURYRSTOPDT, FEDCURQTRSTARTDT, FEDCURQTRSTOPDT, FEDCURHALFYRSTARTDT, FEDCURHALFYRSTOPDT, FEDCURYRSTARTDT, FEDCURYRSTOPDT, STATECURQTRSTARTDT, STATECURQTRSTOPDT, STATECURHALFYRSTARTDT, STATECURHALFYRSTOPDT, STATECURYRSTARTDT, STATECURYRSTOPDT, FMRPTSTARTMM, FMRPTENDMM, FMISSSTARTMM, FMISSENDMM, FMYR, CREATEUSERID, CREATEDTTM)
+SELECT 1, date(m, '+2 months', '-1 day'), date(m, '+1 month', '-1 day'), date(m, '-1 day'), date(m, '-1 month', '-1 day'), date(m, '+1 month', '-1 day'),
+    q, date(q, '+3 months', '-1 day'), ch, date(ch, '+6 months', '-1 day'), date(m, 'start of year'), date(m, 'start of year', '+12 months', '-1 day'),
+    q, date(q, '+3 months', '-1 day'), fh, date(fh, '+6 months', '-1 day'), fy, date(fy, '+12 months', '-1 day'),
+    q, date(q, '+3 months', '-1 day'), fh, date(fh, '+6 months', '-1 day'), fy, date(fy, '+12 months', '-1 day'),
+    10, 9, 10, 9, strftime('%Y', fy) + 1, 'setup', '2024-01-01'
+FROM (SELECT date('now', 'start of month') AS m, date('now', 'start of month', printf('-%d months', (strftime('%m', 'now') - 1) % 3)) AS q,
+    date('now', 'start of month', printf('-%d months', (strftime('%m', 'now') - 1) % 6)) AS ch, date('now', 'start of month', printf('-%d months', (strftime('%m', 'now') + 2) % 6)) AS fh,
+    date('now', 'start of month', printf('-%d months', (strftime('%m', 'now') + 2) % 12)) AS fy);
+-- ACCOUNTINGPERIOD: the accounting schedule (038 journal, accounting schedule and report windows), the twelve months of
+-- the federal fiscal year above, open; a period is the calendar month of its year, as the reports read it (ACCTGYR + LPAD(ACCTGPERIOD)).
+INSERT INTO ACCOUNTINGPERIOD (ACCTGYR, ACCTGPERIOD, ACCTGPERIODSTATUSCD, ACCTGPERIODDESC, STARTDT, ENDDT, CREATEUSERID, CREATEDTTM)
+SELECT CAST(strftime('%Y', d) AS INTEGER), CAST(strftime('%m', d) AS INTEGER), 'Y', 'Period ' || (n + 1), d, date(d, '+1 month', '-1 day'), 'setup', '2024-01-01'
+FROM (SELECT date(FEDCURYRSTARTDT, '+' || n || ' months') AS d, n FROM PROCESSCONTROL,
+    (SELECT 0 AS n UNION ALL SELECT 1 UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4 UNION ALL SELECT 5 UNION ALL SELECT 6
+     UNION ALL SELECT 7 UNION ALL SELECT 8 UNION ALL SELECT 9 UNION ALL SELECT 10 UNION ALL SELECT 11) AS months);
 
 -- REFERENCEDICTIONARY, financial management codes (038 fund, account, journal and rebate windows).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('FUNDSTATUS', 'A', 'Active', 1, 'Y', 'Y', 'N');

@@ -124,6 +124,11 @@ Namespace Global.WicServicesStandIn
                 writer.WriteStartElement(operation & "Response", ns)
                 If method.ReturnType IsNot GetType(Void) Then
                     Dim wire As Type = If(proxy Is Nothing, method.ReturnType, proxy.ReturnType)
+                    ' A manager's plain text answer goes as the server's XML answer of it, which the clients read
+                    ' with Translator.fromXML (an answer that is XML already goes as it is).
+                    If TypeOf result Is String AndAlso Not CStr(result).TrimStart().StartsWith("<") AndAlso
+                       Not GetType(System.Web.Services.WebService).IsAssignableFrom(method.ReflectedType) AndAlso
+                       Not Answers.XmlSerialized.Contains(service & "." & operation) Then result = Global.WIC.ServiceAgents.Converter.DataSetToXml(result)
                     WriteElement(writer, operation & "Result", ns, ToWire(result, wire), wire)
                 End If
                 Dim proxyOut() As ParameterInfo = If(proxy Is Nothing, parameters, proxy.GetParameters()).Where(Function(q) q.ParameterType.IsByRef).ToArray()

@@ -203,6 +203,8 @@ Namespace Infragistics.Win.UltraWinEditors
         ''' <summary>The number shown, by NumericType; DBNull when left empty.</summary>
         Public Shadows Property Value() As Object
             Get
+                ' Text typed and not yet taken (the box still has the focus) is taken first, as NumericUpDown does.
+                If UserEdit Then ValidateEditText()
                 If mIsNull Then Return DBNull.Value
                 Return ToType(MyBase.Value)
             End Get
