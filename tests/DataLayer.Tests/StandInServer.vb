@@ -56,6 +56,8 @@ Public Class StandInServer
             serializer.Serialize(writer, settings)
         End Using
         WIC.Common.SessionSettings.Load(file)
+        ' The agents a test class before made online work offline, as a clinic picked offline sets them.
+        WIC.ServiceAgents.Instance.SetOnline(False)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

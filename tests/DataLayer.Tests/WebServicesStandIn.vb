@@ -49,6 +49,7 @@ Public Class WebServicesStandIn
             serializer.Serialize(writer, settings)
         End Using
         WIC.Common.SessionSettings.Load(file)
+        WIC.ServiceAgents.Instance.SetOnline(True)
 
         Dim key As String = Nothing, vector As String = Nothing
         WIC.Common.Utilities.GetParts(key, vector)
