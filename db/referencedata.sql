@@ -20,6 +20,15 @@ INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (2, '011', '01
 INSERT INTO V_ALLLOCATIONS (LocationID, ServiceSiteID, AgencyID, AgencyName, ClinicName, LocationName, LocationIsClinic) VALUES (1, '000', '000', 'State Office', 'State Office', 'State Office', 'N');
 INSERT INTO V_ALLLOCATIONS (LocationID, ServiceSiteID, AgencyID, AgencyName, ClinicName, LocationName, LocationIsClinic) VALUES (2, '011', '010', 'Central Agency', 'Central Clinic', 'Central Agency - Central Clinic', 'Y');
 
+-- The clinics' local (MIMETO) server settings: each service site a MIMETO clinic, downloadable (a staffing assignment
+-- is made at a downloadable clinic's location), in the standard configuration group (047's default group 1: what a
+-- local server takes along).
+INSERT INTO MIMETO_DownloadSettings (DownloadSettingsID, Description, CertHistNum, BenefitHistNum, DownloadAlertData, DownloadHouseholdHistoryData, DownloadTransferHistoryData, DownloadImagesSelectedClinic, DownloadImagesSkeletonClinic, Active) VALUES (1, 'Standard', 2, 3, 'Y', 'Y', 'Y', 1, 0, 'Y');
+INSERT INTO MIMETO_Clinics (MimetoClinicId, AgencyID, ServiceSiteID, IsOnline, IsActive, AllowForceCheckOut, DefaultToLocked, IsDownloadable) VALUES ('3F1C0000-0000-4000-8000-000000000000', '000', '000', 1, 1, 0, 0, 1);
+INSERT INTO MIMETO_Clinics (MimetoClinicId, AgencyID, ServiceSiteID, IsOnline, IsActive, AllowForceCheckOut, DefaultToLocked, IsDownloadable) VALUES ('3F1C0000-0000-4000-8000-000000000011', '010', '011', 1, 1, 0, 0, 1);
+INSERT INTO MIMETO_ClinicDownloadSettings (MimetoClinicID, DownloadSettingsID) VALUES ('3F1C0000-0000-4000-8000-000000000000', 1);
+INSERT INTO MIMETO_ClinicDownloadSettings (MimetoClinicID, DownloadSettingsID) VALUES ('3F1C0000-0000-4000-8000-000000000011', 1);
+
 -- The clinic works offline on its local server.
 INSERT INTO OfflineClinicFlag (AgencyID, ServiceSiteID, IsOffline) VALUES ('010', '011', '1');
 

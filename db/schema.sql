@@ -2949,7 +2949,7 @@ CREATE TABLE MIMETOOverallMetricMapping (
 
 -- MIMETO_ClinicDownloadSettings: Mapping/MIMETO_ClinicDownloadSettingsMapping.vb
 CREATE TABLE MIMETO_ClinicDownloadSettings (
-    ClinicDownloadSettingsID int NOT NULL,
+    ClinicDownloadSettingsID int IDENTITY(1,1) NOT NULL,
     MimetoClinicID varchar(25) NULL,
     DownloadSettingsID int NULL,
     CreateUserID varchar(20) NULL,
@@ -2959,9 +2959,9 @@ CREATE TABLE MIMETO_ClinicDownloadSettings (
     PRIMARY KEY (ClinicDownloadSettingsID)
 );
 
--- MIMETO_DownloadSettings: Mapping/MIMETO_DownloadSettingsMapping.vb
+-- MIMETO_DownloadSettings: Mapping/MIMETO_DownloadSettingsMapping.vb (its key an Identity field)
 CREATE TABLE MIMETO_DownloadSettings (
-    DownloadSettingsID int NOT NULL,
+    DownloadSettingsID int IDENTITY(1,1) NOT NULL,
     Description varchar(100) NULL,
     CertHistNum int NULL,
     BenefitHistNum int NULL,
@@ -2977,6 +2977,131 @@ CREATE TABLE MIMETO_DownloadSettings (
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (DownloadSettingsID)
 );
+
+-- MIMETO_Clinics: the clinics that may work on a local (MIMETO) server, one a service site, keyed by a GUID
+-- (DataSynchronizationMIMETOManager.MIMETO_Clinics*; 022 SystemManager.SaveServiceSite adds a new clinic's row).
+CREATE TABLE MIMETO_Clinics (
+    MimetoClinicId uniqueidentifier NOT NULL,
+    AgencyID varchar(3) NULL,
+    ServiceSiteID varchar(3) NULL,
+    IsOnline bit NULL,
+    IsActive bit NULL,
+    AllowForceCheckOut bit NOT NULL DEFAULT 0,
+    DefaultToLocked bit NOT NULL DEFAULT 0,
+    IsDownloadable bit NULL,
+    CreateUserID varchar(40) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(40) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (MimetoClinicId)
+);
+
+-- MIMETO_SkeletonsForSelectedClinic: the other clinics (skeletons) whose data a downloadable clinic's server takes along.
+CREATE TABLE MIMETO_SkeletonsForSelectedClinic (
+    SkeletonsForSelectedClinicID int IDENTITY(1,1) NOT NULL,
+    SelectedClinicID uniqueidentifier NULL,
+    SkeletonClinicID uniqueidentifier NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL
+);
+
+-- MIMETO_MachineRegistration: the network cards (MAC addresses) a remote machine registered with, each approved or not
+-- (dsMIMETO_MachineRegistration; 065 frmRemoteMachineMIMETO).
+CREATE TABLE MIMETO_MachineRegistration (
+    ClientComputerName varchar(100) NOT NULL,
+    MACAddress varchar(100) NOT NULL,
+    Approved varchar(1) NULL,
+    CreateDtTm datetime NULL,
+    CreateUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    PRIMARY KEY (ClientComputerName, MACAddress)
+);
+
+-- CheckoutClinic, SynchronizationStatistics, SynchronizationConflicts, SynchronizationUniqueConstraintConflicts: what
+-- a remote machine's check-out (DataSyncType O) or check-in (I) of a Checkout synchronized: the clinics it took, the
+-- changes by table and the conflicts (the tables of dsReportMIMETO002; the overall metrics add them up).
+CREATE TABLE CheckoutClinic (
+    ID int IDENTITY(1,1) NOT NULL,
+    CheckOutID int NOT NULL,
+    ClinicID uniqueidentifier NOT NULL
+);
+
+CREATE TABLE SynchronizationStatistics (
+    ID int IDENTITY(1,1) NOT NULL,
+    CheckOutID int NOT NULL,
+    TableName varchar(128) NULL,
+    TotalChanges int NULL,
+    ChangesApplied int NULL,
+    ChangesFailed int NULL,
+    Deletes int NULL,
+    Inserts int NULL,
+    Updates int NULL,
+    RejectedChanges int NULL,
+    DataSyncType varchar(1) NULL,
+    CreatedDate datetime NULL,
+    CreatedByAppUserID varchar(50) NULL,
+    ModifyDtTm datetime NULL,
+    LastModifiedByAppUserID varchar(50) NULL
+);
+
+CREATE TABLE SynchronizationConflicts (
+    ID int IDENTITY(1,1) NOT NULL,
+    CheckoutID int NOT NULL,
+    TableName varchar(128) NULL,
+    ColumnName varchar(128) NULL,
+    TableID varchar(50) NULL,
+    ServerValue varchar(500) NULL,
+    Clientvalue varchar(500) NULL,
+    UsedServerValue bit NULL,
+    ServerConflictType varchar(50) NULL,
+    ClientConflictType varchar(50) NULL,
+    ResolvedValue varchar(500) NULL,
+    DataSyncType varchar(1) NULL,
+    CreatedDate datetime NULL,
+    CreatedByAppUserID varchar(50) NULL,
+    ModifyDtTm datetime NULL,
+    LastModifiedByAppUserID varchar(50) NULL
+);
+
+CREATE TABLE SynchronizationUniqueConstraintConflicts (
+    ID int IDENTITY(1,1) NOT NULL,
+    CheckoutID int NOT NULL,
+    TableName varchar(128) NULL,
+    ColumnName varchar(128) NULL,
+    InUniqueConstraint varchar(1) NULL,
+    ServerValue varchar(500) NULL,
+    ClientValue varchar(500) NULL,
+    UsedServerValue varchar(1) NULL,
+    ParentTable varchar(128) NULL,
+    ConflictGroup int NULL,
+    ResolvedValue varchar(500) NULL,
+    DataSyncType varchar(1) NULL,
+    CreatedDate datetime NULL,
+    CreatedByAppUserID varchar(50) NULL,
+    ModifyDtTm datetime NULL,
+    LastModifiedByAppUserID varchar(50) NULL
+);
+
+-- V_MIMETO_SYNCMETRICS: each synchronization of a checkout, its check-out (DataSyncType O) and its check-in (I), with
+-- the records it moved and its conflicts (the overall metrics and the checkout history of 047's reports).
+CREATE VIEW V_MIMETO_SYNCMETRICS AS
+SELECT c.ID, c.MachineName, 'Check Out' AS TypeOfSynchronization, c.CheckOutStart AS StartDateTime,
+       c.CheckOutByAppUserID AS UserID, c.CheckOutFinish AS EndDateTime, 'O' AS DataSyncType, c.CreatedDate,
+       (SELECT ISNULL(SUM(s.TotalChanges), 0) FROM SynchronizationStatistics s WHERE s.CheckOutID = c.ID AND s.DataSyncType = 'O') AS RecordVolume,
+       (SELECT COUNT(*) FROM SynchronizationConflicts x WHERE x.CheckoutID = c.ID AND x.DataSyncType = 'O')
+       + (SELECT COUNT(*) FROM SynchronizationUniqueConstraintConflicts u WHERE u.CheckoutID = c.ID AND u.DataSyncType = 'O') AS RecordConflicts,
+       (SELECT MIN(r.MACAddress) FROM MIMETO_MachineRegistration r WHERE r.ClientComputerName = c.MachineName) AS MACAddress
+FROM Checkout c WHERE c.CheckOutStart IS NOT NULL
+UNION ALL
+SELECT c.ID, c.MachineName, 'Check In', c.CheckInStart, c.CheckInByAppUserID, c.CheckInFinish, 'I', c.CreatedDate,
+       (SELECT ISNULL(SUM(s.TotalChanges), 0) FROM SynchronizationStatistics s WHERE s.CheckOutID = c.ID AND s.DataSyncType = 'I'),
+       (SELECT COUNT(*) FROM SynchronizationConflicts x WHERE x.CheckoutID = c.ID AND x.DataSyncType = 'I')
+       + (SELECT COUNT(*) FROM SynchronizationUniqueConstraintConflicts u WHERE u.CheckoutID = c.ID AND u.DataSyncType = 'I'),
+       (SELECT MIN(r.MACAddress) FROM MIMETO_MachineRegistration r WHERE r.ClientComputerName = c.MachineName)
+FROM Checkout c WHERE c.CheckInStart IS NOT NULL;
 
 -- ======== 048_WICDirectDistribution
 
@@ -7535,7 +7660,7 @@ CREATE TABLE PasswordDictionary (
 
 -- PasswordHistory: WIC/Security/Mapping/PasswordHistoryMapping.vb
 CREATE TABLE PasswordHistory (
-    PasswordHistoryID int NOT NULL,
+    PasswordHistoryID int IDENTITY(1,1) NOT NULL,
     UserID varchar(20) NULL,
     Password varchar(50) NULL,
     CreateUserID varchar(20) NULL,

@@ -307,7 +307,9 @@ End Sub
 ''' <remarks>Force VerticalScroll</remarks>
 Public Sub ScrollToRow(ByVal row As Integer)
     If Me.DataSource Is Nothing Then Return
-    ' Calls the base scroll handler directly with row as the scroll event's new value.
+    ' Calls the base scroll handler directly with row as the scroll event's new value, at most the
+    ' first row that still shows the last one (Mono's grid scrolls past it, Windows' does not).
+    If ListManager IsNot Nothing Then row = Math.Max(0, Math.Min(row, ListManager.Count - VisibleRowCount))
     GridVScrolled(Me, New System.Windows.Forms.ScrollEventArgs(ScrollEventType.LargeIncrement, row))
 End Sub
 

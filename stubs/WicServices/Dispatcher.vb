@@ -1,10 +1,10 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
-' Dispatcher: what serves an operation of a service, in this order: (1) the first-commit server class that holds it
-' (057's VendorService: its web method X or XXML),
-' (2) the business manager that the agent's offline branch of that service calls, its method of the operation's name
-' (or of the name that branch calls it by),
-' (3) the stand-in's own code, the method of the operation's name in the class WicServicesStandIn.Operations.<Service>
-' (stubs/WicServices/Operations). The parameters are read by element name into the serving method's parameter types;
+' Dispatcher: what serves an operation of a service, in this order: (1) the stand-in's own code, the method of the
+' operation's name in the class WicServicesStandIn.Operations.<Service> (stubs/WicServices/Operations), written where
+' the next two do not answer as the callers read it, (2) the first-commit server class that holds it (057's
+' VendorService: its web method X or XXML),
+' (3) the business manager that the agent's offline branch of that service calls, its method of the operation's name
+' (or of the name that branch calls it by). The parameters are read by element name into the serving method's parameter types;
 ' the answer is written as the client's proxy (057 / 053) reads it.
 
 Imports System.Reflection
@@ -162,17 +162,17 @@ Namespace Global.WicServicesStandIn
         End Function
 
         ''' <summary>
-        ''' The method that serves an operation: the first class of the service (then Operations.&lt;Service&gt;) with a
+        ''' The method that serves an operation: the first class (Operations.&lt;Service&gt;, then the service's) with a
         ''' public method of the operation's name that takes that many arguments; of several, the closest in count. A
         ''' web service class (057's VendorService) holds an operation X by its web method X or XXML when that takes
         ''' every parameter the client sends, by name, and answers what the client reads.
         ''' </summary>
         Private Shared Function Resolve(ByVal service As String, ByVal operation As String, ByVal sent As List(Of String), ByVal proxy As MethodInfo) As MethodInfo
             Dim classes As New List(Of Type)
-            Dim known() As Type = Nothing
-            If Servers.TryGetValue(service, known) Then classes.AddRange(known)
             Dim own As Type = GetType(Dispatcher).Assembly.GetType("WicServicesStandIn.Operations." & service, False, True)
             If own IsNot Nothing Then classes.Add(own)
+            Dim known() As Type = Nothing
+            If Servers.TryGetValue(service, known) Then classes.AddRange(known)
             Dim count As Integer = sent.Count
             Dim managerName As String = Nothing
             If Not Renamed.TryGetValue(service & "." & operation, managerName) Then managerName = operation
@@ -194,8 +194,10 @@ Namespace Global.WicServicesStandIn
                     If ps.Count(Function(p) Not p.IsOptional) > count Then Continue For
                     If best Is Nothing OrElse Math.Abs(ps.Length - count) < Math.Abs(best.GetParameters().Length - count) Then best = m
                 Next
-                ' A method that drops some of what the client sends serves only when no later class takes it all.
-                If best IsNot Nothing AndAlso best.GetParameters().Length >= count Then Return best
+                ' A method that drops some of what the client sends, or answers nothing where the client reads an answer,
+                ' serves only when no later class takes it all.
+                If best IsNot Nothing AndAlso best.GetParameters().Length >= count AndAlso
+                        Not (best.ReturnType Is GetType(Void) AndAlso proxy IsNot Nothing AndAlso proxy.ReturnType IsNot GetType(Void)) Then Return best
                 If fallback Is Nothing Then fallback = best
             Next
             ' An operation sent under another name than its proxy method's (GetResourceSchedulesForDate, the proxy's
@@ -263,11 +265,13 @@ Namespace Global.WicServicesStandIn
 
         Private Shared Sub WriteElement(ByVal writer As XmlWriter, ByVal name As String, ByVal ns As String, ByVal value As Object, ByVal wire As Type)
             If value Is Nothing Then Return
-            If TypeOf value Is String Then
+            ' A proxy that reads an Object reads a text or number by its xsi:type.
+            Dim typed As Boolean = wire Is GetType(Object) AndAlso (TypeOf value Is String OrElse value.GetType().IsPrimitive)
+            If TypeOf value Is String AndAlso Not typed Then
                 writer.WriteElementString(name, ns, CStr(value))
                 Return
             End If
-            Dim type As Type = value.GetType()
+            Dim type As Type = If(typed, wire, value.GetType())
             If wire IsNot Nothing AndAlso wire IsNot GetType(Object) AndAlso Not wire.IsInterface AndAlso wire.IsInstanceOfType(value) Then type = wire
             Serializer(type, name, ns).Serialize(writer, value)
         End Sub

@@ -99,21 +99,22 @@ Namespace WIC.Security
             End Set
         End Property
 
+        Public Property IsActive() As Boolean
+            Get
+                Return Not Me.mIsInActive
+            End Get
+            Set(ByVal value As Boolean)
+                Me.mIsInActive = Not value
+            End Set
+        End Property
+
         ''' <summary>
-        ''' True only when the user is not flagged inactive and the inactive date is later than the
-        ''' local time now. The default date is Date.MinValue, so a new user gets False until a
-        ''' later date is set.
+        ''' True when the user is active, or inactive from an inactive date later than the local time
+        ''' now (an active user has no inactive date, as the management console saves it).
         ''' </summary>
         Public ReadOnly Property HasAllowedToLogin() As Boolean
             Get
-                Dim _allowToLogin As Boolean = False
-
-                If Me.mIsInActive Then
-                    _allowToLogin = False
-                ElseIf Not mIsInActive And (mInActiveDate > DateTime.Now) Then
-                    _allowToLogin = True
-                End If
-                Return _allowToLogin
+                Return Not mIsInActive OrElse mInActiveDate > DateTime.Now
             End Get
         End Property
 

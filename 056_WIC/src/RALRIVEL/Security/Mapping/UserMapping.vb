@@ -24,9 +24,9 @@ Namespace WIC.Security.Mapping
                 .Add(New FieldMapping("UserId", "UserID", True, "String", DataType.VarChar, 20))
                 .Add(New FieldMapping("Password", "Password", False, "String", DataType.VarChar, 24))
                 .Add(New FieldMapping("InActiveDate", "InActiveDate", False, "Date", DataType.DateTime))
-                ' The IsInActive property is mapped to the Active column as a one-character
-                ' Boolean.
-                .Add(New FieldMapping("IsInActive", "Active", False, "Boolean", DataType.VarChar, 1))
+                ' The Active column (Y: active, as UserProfile.IsActive writes it) as a one-character
+                ' Boolean; IsInActive is its opposite.
+                .Add(New FieldMapping("IsActive", "Active", False, "Boolean", DataType.VarChar, 1))
                 .Add(New FieldMapping("FirstName", "FirstName", True, "String", DataType.VarChar, 50))
                 .Add(New FieldMapping("LastName", "LastName", True, "String", DataType.VarChar, 50))
                 .Add(New FieldMapping("MiddleInitial", "MiddleInitial", True, "String", DataType.VarChar, 1))

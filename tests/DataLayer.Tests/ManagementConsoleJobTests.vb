@@ -1,0 +1,62 @@
+Imports WIC.ServiceAgents
+
+''' <summary>The management console's jobs (WicMgmtConsole) through the web services, as the state office works.</summary>
+Public Class ManagementConsoleJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    <Fact>
+    Public Sub AUserAddedWithAStaffingAssignmentLogsInAtItsLocation()
+        Dim key As String = Nothing, vector As String = Nothing
+        WIC.Common.Utilities.GetParts(key, vector)
+        ' As frmUserProfile fills a new user: active with no inactive date, the reset password, a role at a location.
+        Dim profile As New WIC.Security.UserProfile()
+        profile.UserId = "NURSE09"
+        profile.FirstName = "NORA"
+        profile.LastName = "NURSE"
+        profile.IsActive = True
+        profile.InactiveDate = Date.MinValue
+        profile.Password = New DRALENIA.BPDS.Security.CryptographicProvider().Encrypt("Reset2024!", key, vector)
+        Dim assignment As New WIC.Security.UserLocationRoleListItem()
+        assignment.UserId = profile.UserId
+        assignment.LocationId = 1
+        assignment.RoleId = 1
+        profile.UserLocationRoleListItems.Add(assignment)
+        Dim sent As String = Nothing
+        Call New Translator().toXML(profile, sent)
+
+        Assert.Equal("", ServiceInstance.SecurityServices().SaveUserProfile(sent))
+
+        mServices.WorkOnlineAs("NURSE09", "Reset2024!")
+        Dim user As New WIC.Security.User()
+        Call New Translator().fromXML(ServiceInstance.SecurityServices().GetUser("NURSE09"), CType(user, BusinessObject))
+        Assert.True(user.HasAllowedToLogin)
+        Dim locations As New WIC.Security.Locations()
+        Call New Translator().fromXML(ServiceInstance.SecurityServices().GetLocations("NURSE09"), CType(locations, BusinessObjectCollection))
+        Assert.Equal(1, locations.Cast(Of WIC.Security.Location)().Single().LocationId)
+    End Sub
+
+    <Fact>
+    Public Sub AChangedPasswordRuleIsSavedAndReadBackAsTheSettingsWindowShowsIt()
+        ' As frmSettings loads the settings, changes the minimum length and saves them.
+        Dim settings As New WIC.Common.SecuritySettings()
+        Call New Translator().fromXML(ServiceInstance.SecurityServices().GetSecuritySettings(), CType(settings, BusinessObjectCollection))
+        Dim setting As WIC.Common.SecuritySetting = CType(settings(0), WIC.Common.SecuritySetting)
+        setting.PwdMinimumLength = 10
+        Dim sent As String = Nothing
+        Call New Translator().toXML(setting, sent)
+
+        Assert.Equal("", ServiceInstance.SecurityServices().SaveSecuritySetting(sent))
+
+        settings = New WIC.Common.SecuritySettings()
+        Call New Translator().fromXML(ServiceInstance.SecurityServices().GetSecuritySettings(), CType(settings, BusinessObjectCollection))
+        Assert.Equal(10, CType(settings(0), WIC.Common.SecuritySetting).PwdMinimumLength)
+    End Sub
+
+End Class
