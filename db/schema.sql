@@ -7610,6 +7610,15 @@ CREATE TABLE WOMAN (
 
 -- ======== 056_WIC
 
+-- DatabaseVersion: the versions of the database scripts applied (SecurityManager's update inserts a row a script);
+-- a version's CreateDtTm is the date from which the growth statistics of the WHO apply (health notes, risk factors).
+CREATE TABLE DatabaseVersion (
+    Version varchar(20) NOT NULL,
+    CreateDtTm datetime NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (Version)
+);
+
 -- ACCESSLEVEL: WIC/Security/Mapping/AccessLevelMapping.vb
 CREATE TABLE ACCESSLEVEL (
     ACCESSLEVELID int NOT NULL,

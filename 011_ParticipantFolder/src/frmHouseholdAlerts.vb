@@ -231,7 +231,7 @@ Public Class frmHouseholdAlerts
                     .Columns("MessageText").HeaderText = "Alert Text"
                     .Columns("MessageText").DisplayIndex = 3
 
-                    .Columns("ALERTID").Visible = False
+                    .Columns("AlertId").Visible = False
                     .Columns("IsProtected").Visible = False
 
                     .Columns("IsHousehold").Visible = False
@@ -240,11 +240,16 @@ Public Class frmHouseholdAlerts
                     .Columns("MemberLastName").Visible = False
                     .Columns.Remove("MemberLastName")
 
-                    .Columns("FieldValues").Visible = False
-                    .Columns.Remove("FieldValues")
+                    ' Mono's grid makes no column of a collection property: then there is none to hide.
+                    If .Columns.Contains("FieldValues") Then
+                        .Columns("FieldValues").Visible = False
+                        .Columns.Remove("FieldValues")
+                    End If
 
-                    .Columns("FieldMappings").Visible = False
-                    .Columns.Remove("FieldMappings")
+                    If .Columns.Contains("FieldMappings") Then
+                        .Columns("FieldMappings").Visible = False
+                        .Columns.Remove("FieldMappings")
+                    End If
 
                     .Columns("MemberMiddleInitial").Visible = False
                     .Columns.Remove("MemberMiddleInitial")
@@ -255,8 +260,8 @@ Public Class frmHouseholdAlerts
                     .Columns("HouseholdId").Visible = False
                     .Columns.Remove("HouseholdId")
 
-                    .Columns("StateWICID").Visible = False
-                    .Columns.Remove("StateWICID")
+                    .Columns("StateWicId").Visible = False
+                    .Columns.Remove("StateWicId")
 
                     .Columns("IsFarmerMarket").Visible = False
                     .Columns.Remove("IsFarmerMarket")
@@ -264,14 +269,14 @@ Public Class frmHouseholdAlerts
                     .Columns("UpdateRecordCode").Visible = False
                     .Columns.Remove("UpdateRecordCode")
 
-                    .Columns("CreateUserID").Visible = False
-                    .Columns.Remove("CreateUserID")
+                    .Columns("CreateUserId").Visible = False
+                    .Columns.Remove("CreateUserId")
 
                     .Columns("CreateDate").Visible = False
                     .Columns.Remove("CreateDate")
 
-                    .Columns("ModifyUserID").Visible = False
-                    .Columns.Remove("ModifyUserID")
+                    .Columns("ModifyUserId").Visible = False
+                    .Columns.Remove("ModifyUserId")
 
                     .Columns("ModifyDate").Visible = False
                     .Columns.Remove("ModifyDate")

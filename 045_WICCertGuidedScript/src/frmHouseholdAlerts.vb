@@ -228,34 +228,39 @@ Public Class frmHouseholdAlerts
                     .Columns("MessageText").HeaderText = "Alert Text"
                     .Columns("MessageText").DisplayIndex = 3
 
-                    .Columns("ALERTID").Visible = False
+                    .Columns("AlertId").Visible = False
                     .Columns("IsProtected").Visible = False
                     .Columns("IsHousehold").Visible = False
                     .Columns("MessageText250").Visible = False
                     .Columns("MemberLastName").Visible = False
                     .Columns.Remove("MemberLastName")
-                    .Columns("FieldValues").Visible = False
-                    .Columns.Remove("FieldValues")
-                    .Columns("FieldMappings").Visible = False
-                    .Columns.Remove("FieldMappings")
+                    ' Mono's grid makes no column of a collection property: then there is none to hide.
+                    If .Columns.Contains("FieldValues") Then
+                        .Columns("FieldValues").Visible = False
+                        .Columns.Remove("FieldValues")
+                    End If
+                    If .Columns.Contains("FieldMappings") Then
+                        .Columns("FieldMappings").Visible = False
+                        .Columns.Remove("FieldMappings")
+                    End If
                     .Columns("MemberMiddleInitial").Visible = False
                     .Columns.Remove("MemberMiddleInitial")
                     .Columns("AbbreviatedText").Visible = False
                     .Columns.Remove("AbbreviatedText")
                     .Columns("HouseholdId").Visible = False
                     .Columns.Remove("HouseholdId")
-                    .Columns("StateWICID").Visible = False
-                    .Columns.Remove("StateWICID")
+                    .Columns("StateWicId").Visible = False
+                    .Columns.Remove("StateWicId")
                     .Columns("IsFarmerMarket").Visible = False
                     .Columns.Remove("IsFarmerMarket")
                     .Columns("UpdateRecordCode").Visible = False
                     .Columns.Remove("UpdateRecordCode")
-                    .Columns("CreateUserID").Visible = False
-                    .Columns.Remove("CreateUserID")
+                    .Columns("CreateUserId").Visible = False
+                    .Columns.Remove("CreateUserId")
                     .Columns("CreateDate").Visible = False
                     .Columns.Remove("CreateDate")
-                    .Columns("ModifyUserID").Visible = False
-                    .Columns.Remove("ModifyUserID")
+                    .Columns("ModifyUserId").Visible = False
+                    .Columns.Remove("ModifyUserId")
                     .Columns("ModifyDate").Visible = False
                     .Columns.Remove("ModifyDate")
 

@@ -159,11 +159,16 @@ Public Class frmMemberAlerts
                         .Columns.Item("MemberFirstName").Visible = False
                         .Columns.Remove("MemberFirstName")
 
-                        .Columns.Item("FieldValues").Visible = False
-                        .Columns.Remove("FieldValues")
+                        ' Mono's grid makes no column of a collection property: then there is none to hide.
+                        If .Columns.Contains("FieldValues") Then
+                            .Columns.Item("FieldValues").Visible = False
+                            .Columns.Remove("FieldValues")
+                        End If
 
-                        .Columns.Item("FieldMappings").Visible = False
-                        .Columns.Remove("FieldMappings")
+                        If .Columns.Contains("FieldMappings") Then
+                            .Columns.Item("FieldMappings").Visible = False
+                            .Columns.Remove("FieldMappings")
+                        End If
 
                         .Columns.Item("MemberMiddleInitial").Visible = False
                         .Columns.Remove("MemberMiddleInitial")
@@ -174,14 +179,14 @@ Public Class frmMemberAlerts
                         .Columns.Item("AbbreviatedText").Visible = False
                         .Columns.Remove("AbbreviatedText")
 
-                        .Columns.Item("ALERTID").Visible = False
-                        .Columns.Remove("ALERTID")
+                        .Columns.Item("AlertId").Visible = False
+                        .Columns.Remove("AlertId")
 
                         .Columns.Item("HouseholdId").Visible = False
                         .Columns.Remove("HouseholdId")
 
-                        .Columns.Item("StateWICID").Visible = False
-                        .Columns.Remove("StateWICID")
+                        .Columns.Item("StateWicId").Visible = False
+                        .Columns.Remove("StateWicId")
 
                         .Columns.Item("IsProtected").Visible = False
                         .Columns.Remove("IsProtected")
@@ -196,14 +201,14 @@ Public Class frmMemberAlerts
                         .Columns.Remove("IsHousehold")
 
                         'Alert Creator information column now removed from grid
-                        .Columns.Item("CreateUserID").Visible = False
-                        .Columns.Remove("CreateUserID")
+                        .Columns.Item("CreateUserId").Visible = False
+                        .Columns.Remove("CreateUserId")
 
                         .Columns.Item("CreateDate").Visible = False
                         .Columns.Remove("CreateDate")
 
-                        .Columns.Item("ModifyUserID").Visible = False
-                        .Columns.Remove("ModifyUserID")
+                        .Columns.Item("ModifyUserId").Visible = False
+                        .Columns.Remove("ModifyUserId")
 
                         .Columns.Item("ModifyDate").Visible = False
                         .Columns.Remove("ModifyDate")
