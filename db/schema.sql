@@ -5441,7 +5441,7 @@ CREATE TABLE CertHistory (
     CertificationID int NULL,
     MidCertificationID int NULL,
     CertStepID varchar(10) NULL,
-    StepAcknowledged bit NULL,
+    StepAcknowledged char(1) NULL,
     CreateUserId varchar(20) NULL,
     CreateDTTM datetime NULL,
     ModifyUserID varchar(20) NULL,

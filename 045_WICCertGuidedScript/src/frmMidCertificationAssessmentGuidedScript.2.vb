@@ -144,9 +144,6 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         '
         Me.imgLstToolBar.ImageStream = CType(resources.GetObject("imgLstToolBar.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.imgLstToolBar.TransparentColor = System.Drawing.Color.Transparent
-        Me.imgLstToolBar.Images.SetKeyName(0, "")
-        Me.imgLstToolBar.Images.SetKeyName(1, "")
-        Me.imgLstToolBar.Images.SetKeyName(2, "")
         '
         'grpCertGuidedScript
         '
@@ -494,11 +491,6 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         '
         Me.imglstCommonToolbar.ImageStream = CType(resources.GetObject("imglstCommonToolbar.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.imglstCommonToolbar.TransparentColor = System.Drawing.Color.Transparent
-        Me.imglstCommonToolbar.Images.SetKeyName(0, "")
-        Me.imglstCommonToolbar.Images.SetKeyName(1, "")
-        Me.imglstCommonToolbar.Images.SetKeyName(2, "")
-        Me.imglstCommonToolbar.Images.SetKeyName(3, "")
-        Me.imglstCommonToolbar.Images.SetKeyName(4, "")
         '
         'miFile
         '
