@@ -1558,3 +1558,7 @@ INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, Tab
 -- DirectDistribution (001) opens on the choice of its inventory location (frmLocation, 051 InventoryManager
 -- GetInventoryLocations): the state office's store room.
 INSERT OR IGNORE INTO INVENTORYLOCATION (INVENTORYLOCATIONID, LOCATIONID, NAME, LOCATIONISCLINIC) VALUES (1, 1, 'State Office Store Room', 'N');
+
+-- F13 the participant's scanned documents (011 frmScannedDocumentInformation offers the document type "8", a receipt
+-- confirmation, for a scanned page; frmScannedDocuments shows a document's type by its description).
+INSERT INTO DOCUMENTIMAGETYPE (DOCUMENTIMAGETYPECD, DESCRIPTION, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM) VALUES ('8', 'Receipt Confirmation', 'setup', '2024-01-01', 'setup', '2024-01-01');

@@ -14,7 +14,7 @@ Public Class EZTwainManager
       ' The helper executable and the three DLLs are all expected in the directory of the running
       ' executable.
       sPath = WIC.Common.Utilities.GetExecutingDirectory()
-      sPath = sPath & "\EZTwainIPC.exe"
+      sPath = System.IO.Path.Combine(sPath, "EZTwainIPC.exe")
 
       ' Verify files expected to be present in the installation exist. 
       CheckRuntime(sPath)

@@ -6,13 +6,18 @@
 ' Letter page at the resolution and pixel type set; its feeder holds one sheet each time the source
 ' is opened. Images are kept in memory under handles; files and buffers are TIFF (see Dib.vb), and
 ' the TIFF compression and JPEG quality asked for are not applied. The stand-in has no user
-' interface, log or window messages, takes no direct source-manager triplets (Mgr lists no source
+' interface, log or window messages, takes one direct source-manager triplet (Mgr lists the source's
 ' identity) and has no duplex. It holds no licence keys: it accepts none, so a licence or
 ' registration call answers unlicensed (False).
 
 Public NotInheritable Class EZTwain
 
     Private Const SourceName As String = "Blank Page Scanner"
+    ''' <summary>The source's maker and product family as its identity gives them (the machine's device list, the
+    ''' System.Management stand-in's Win32_PnPEntity, names the scanner by the same maker and product name).</summary>
+    Public Const Manufacturer As String = "WIC Stand-in"
+    Public Const ProductFamily As String = "Blank Page"
+    Public Const ProductName As String = SourceName
     Private Const PageWidthInches As Double = 8.5
     Private Const PageHeightInches As Double = 11
 
@@ -155,10 +160,55 @@ Public NotInheritable Class EZTwain
         mSheets = 0
     End Sub
 
-    ''' <summary>The stand-in takes no triplets: no source identity is listed.</summary>
+    ''' <summary>The one source-manager triplet taken: listing the sources' identities (DG_CONTROL / DAT_IDENTITY /
+    ''' MSG_GETFIRST, then MSG_GETNEXT until it fails), with the source manager open. pData is a TW_IDENTITY.</summary>
     Public Shared Function Mgr(ByVal DG As Integer, ByVal DAT As Integer, ByVal MSG As Integer, ByVal pData As IntPtr) As Boolean
-        Return Fail(ErrorNotSupported)
+        If DG <> DgControl OrElse DAT <> DatIdentity OrElse (MSG <> MsgGetFirst AndAlso MSG <> MsgGetNext) Then Return Fail(ErrorNotSupported)
+        If mState < 3 Then Return Fail(ErrorWrongState)
+        If MSG = MsgGetNext OrElse pData = IntPtr.Zero Then Return Fail(ErrorNoSuchSource)
+        Dim identity As New TwIdentity
+        ' No id assigned yet (0): EZTwainManager hands the identity's Id to Marshal.FreeHGlobal, which frees nothing for 0.
+        identity.Id = 0
+        identity.Version.MajorNum = 1
+        identity.Version.Language = 13
+        identity.Version.Country = 1
+        identity.Version.Info = "1.0"
+        identity.ProtocolMajor = 1
+        identity.ProtocolMinor = 9
+        identity.SupportedGroups = DgControl Or DgImage
+        identity.Manufacturer = Manufacturer
+        identity.ProductFamily = ProductFamily
+        identity.ProductName = SourceName
+        Marshal.StructureToPtr(identity, pData, False)
+        Return True
     End Function
+
+    Private Const DgControl As Integer = 1
+    Private Const DgImage As Integer = 2
+    Private Const DatIdentity As Integer = 3
+    Private Const MsgGetFirst As Integer = 4
+    Private Const MsgGetNext As Integer = 5
+
+    <StructLayout(LayoutKind.Sequential, Pack:=2)>
+    Private Structure TwVersion
+        Public MajorNum As UShort
+        Public MinorNum As UShort
+        Public Language As UShort
+        Public Country As UShort
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=34)> Public Info As String
+    End Structure
+
+    <StructLayout(LayoutKind.Sequential, Pack:=2)>
+    Private Structure TwIdentity
+        Public Id As UInteger
+        Public Version As TwVersion
+        Public ProtocolMajor As UShort
+        Public ProtocolMinor As UShort
+        Public SupportedGroups As UInteger
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=34)> Public Manufacturer As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=34)> Public ProductFamily As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=34)> Public ProductName As String
+    End Structure
 
     Public Shared Function LastErrorCode() As Integer
         Return mLastError
