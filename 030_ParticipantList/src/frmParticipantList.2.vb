@@ -23,8 +23,8 @@ Partial Public Class frmParticipantList
     ''' Read once when the form is created, so a later change to the staff member's location is not
     ''' seen by this instance.
     ''' </summary>
-    Private mCurrentClinicId As Integer = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.ClinicId
-    Private mCurrentAgencyId As Integer = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
+    Private mCurrentClinicId As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.ClinicId
+    Private mCurrentAgencyId As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
     Private mEBTHouseholdID As String = ""
     Private mPreviousRowIndex As Integer = -1
     Public StateWicIDCollection As Hashtable = New Hashtable
