@@ -105,6 +105,74 @@ Partial Public Class ctlDemographics
     End Sub
 
     ''' <summary>
+    ''' Copies the pages that are loaded (LoadDemo1, LoadDemo2, LoadDemo3 fill them) back into the
+    ''' member, the household and the certification, field for field as those fill the controls.
+    ''' </summary>
+    Protected Overrides Sub OnGetControlValues()
+        If mParticipant Is Nothing OrElse mParticipant.Member Is Nothing Then Exit Sub
+        If mLoadedDemo1 Then
+            With mParticipant.Member
+                .LastName = txtLastName.Text
+                .FirstName = txtFirstName.Text
+                .MiddleInitial = txtMI.Text
+                If Not BusinessRules.GetHideMedicaidID Then .MedicaidID = txtMedicaidID.Text
+                If IsDate(uccDateOfBirth.Value) Then .DateOfBirth = CDate(uccDateOfBirth.Value)
+                If ucboGender.Value IsNot Nothing Then .GenderCode = ucboGender.Value.ToString
+                .SocialSecurityNumber = umeSocialSecurityNumber.GetText(UltraWinMaskedEdit.MaskMode.Raw).Trim
+                If ucboResidencyProof.Value IsNot Nothing Then
+                    .ResidencyProofCode = ucboResidencyProof.Value.ToString
+                    .ResidencyVerifiedDate = mResidencyVerifiedDate
+                End If
+                If ucboIDProof.Value IsNot Nothing Then .IdentificationProofCode = ucboIDProof.Value.ToString
+                If cboFixedNighttimeLocation.SelectedValue IsNot Nothing Then .FixedLocationId = CInt(cboFixedNighttimeLocation.SelectedValue)
+                .MotherLastName = txtMaidenLast.Text
+                .MotherFirstName = txtMaidenFirst.Text
+                .MotherMiddleInitial = txtMotherMI.Text
+                If cboClinicAssigned.SelectedValue IsNot Nothing Then .ClinicId = cboClinicAssigned.SelectedValue.ToString
+                .HasFosterParents = chkLivingWithFosterParents.Checked
+                If chkBatchIssuance.Visible Then .IsBatchIssuance = chkBatchIssuance.Checked
+            End With
+            If mParticipant.Household IsNot Nothing Then
+                With mParticipant.Household
+                    .IsHomeless = chkHomeless.Checked
+                    If IsDate(uccDateVerify.Value) Then .HomeLessVerifiedDate = CDate(uccDateVerify.Value)
+                    .Address = txtResidenceAddress.Text
+                    .IsMigrant = chkMigrant.Checked
+                    .State = umeResidenceState.Text
+                    If cboResidenceCounty.SelectedIndex > -1 Then .CountyCode = cboResidenceCounty.SelectedValue.ToString
+                    If cboResidenceCity.SelectedIndex > -1 Then .LocalMunicipalityCode = cboResidenceCity.SelectedValue.ToString
+                    .Zip = umeResidenceZip.GetText(UltraWinMaskedEdit.MaskMode.Raw).Trim
+                    .MailAddress = txtMailAddress.Text
+                    .MailCity = txtMailCity.Text
+                    .MailState = umeMailState.Text
+                    .MailZip = umeMailZip.GetText(UltraWinMaskedEdit.MaskMode.Raw).Trim
+                    .Telephone1 = umeTelephone1.GetText(UltraWinMaskedEdit.MaskMode.Raw).Trim
+                    .TelephoneCommentOne = txtComment1.Text
+                    .Telephone2 = umeTelephone2.GetText(UltraWinMaskedEdit.MaskMode.Raw).Trim
+                    .TelephoneCommentTwo = txtComment2.Text
+                    .EmailAddress = txtEmail.Text.Trim
+                End With
+            End If
+            If mParticipant.Certification IsNot Nothing AndAlso (radYes.Checked Or radNo.Checked) Then
+                mParticipant.Certification.IsPhysicallyPresent = radYes.Checked
+                mParticipant.Certification.ReasonNotPresentCode = If(radNo.Checked AndAlso ucboReasonNotPresent.Value IsNot Nothing, ucboReasonNotPresent.Value.ToString, "")
+            End If
+        End If
+        If mLoadedDemo2 Then
+            If mParticipant.Household IsNot Nothing AndAlso ucboHowHeardWic.Value IsNot Nothing Then mParticipant.Household.LearnedOfWicCode = ucboHowHeardWic.Value.ToString
+            With mParticipant.Member
+                If ucboDisability.Value IsNot Nothing Then .DisabilityCode = ucboDisability.Value.ToString
+                If ucboInsuranceType.Value IsNot Nothing Then .InsuranceTypeCode = ucboInsuranceType.Value.ToString
+                If ucboMedicalHomeType.Value IsNot Nothing Then .MedicalHomeTypeCode = ucboMedicalHomeType.Value.ToString
+                If cboMedicalHome.SelectedValue IsNot Nothing Then .MedicalHomeId = CInt(cboMedicalHome.SelectedValue)
+                If ucboMedicalClinic.SelectedValue IsNot Nothing Then .MedicalClinicID = CInt(ucboMedicalClinic.SelectedValue)
+                If ucboMedicalProvider.SelectedValue IsNot Nothing Then .MedicalProviderID = CInt(ucboMedicalProvider.SelectedValue)
+            End With
+        End If
+        If mLoadedDemo3 AndAlso mParticipant.Household IsNot Nothing Then GetDemographicsAdditionInfo2()
+    End Sub
+
+    ''' <summary>
     ''' Copies the second demographics page into the household. A disabled combo leaves its stored
     ''' value untouched, and an empty one stores an empty string. Check boxes, name boxes and
     ''' relationships are copied whether or not any combo is enabled.

@@ -99,4 +99,22 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({"20000021", "20000022"}, calendar.GetParticipantAppointmentSchedule("10000021", String.Empty).Cast(Of WIC.Calendar.ParticipantScheduleListItem)().Select(Function(s) s.StateWicId).OrderBy(Function(s) s))
     End Sub
 
+    <Fact>
+    Public Sub TheDemographicsSavedTwiceAreShownAgainAndEachEarlierMailAddressIsKept()
+        AddHousehold("10000041", "20000041", "20000042")
+        Dim agent = Instance.ParticipantServicesAgent()
+        ' As the folder saves its Demographics tab, twice: a new mail address and e-mail each time.
+        For Each street In {"7 Oak Street", "9 Pine Street"}
+            Dim participant = agent.GetParticipant("20000041")
+            participant.Household.MailAddress = street
+            participant.Household.EmailAddress = "ann.lee@example.org"
+            agent.SaveParticipant(participant)
+        Next
+
+        Dim reopened = agent.GetParticipant("20000041")
+        Assert.Equal("9 Pine Street", reopened.Household.MailAddress)
+        Assert.Equal("ann.lee@example.org", reopened.Household.EmailAddress)
+        Assert.Equal({"5 Elm Street", "7 Oak Street"}, agent.GetHouseholdHistorys("10000041", "Address").Cast(Of HouseholdHistory)().Select(Function(h) h.MailAddress).OrderBy(Function(a) a))
+    End Sub
+
 End Class
