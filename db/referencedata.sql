@@ -1537,6 +1537,9 @@ INSERT INTO BFCONTACTTOPIC (BFCONTACTTOPICID, DESCRIPTION, ACTIVE) VALUES (1, 'L
 INSERT INTO BFCONTACTTOPIC (BFCONTACTTOPICID, DESCRIPTION, ACTIVE) VALUES (2, 'Milk supply', 'Y');
 INSERT INTO BFCONTACTTOPIC (BFCONTACTTOPICID, DESCRIPTION, ACTIVE) VALUES (3, 'Returning to work or school', 'Y');
 INSERT INTO BFCONTACTTOPIC (BFCONTACTTOPICID, DESCRIPTION, ACTIVE) VALUES (4, 'Breast pump use', 'Y');
+-- The ways a peer counselor reaches the participant (dictionary CounselorContactType; 028 frmContact offers them).
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('CounselorContactType', '1', 'Telephone', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('CounselorContactType', '2', 'In person', 2, 'Y', 'Y', 'N');
 -- Inventory item statuses (Dictionary INVITEMSTATUS = BreastpumpDisposition/InventoryDisposition; 051 InventoryManager
 -- writes C consigned, I issued, X retired; frmManageConsignedBreastpumps filters and shows the disposition by them).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('INVITEMSTATUS', 'C', 'Consigned', 1, 'Y', 'Y', 'N');
