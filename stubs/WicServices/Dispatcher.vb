@@ -238,6 +238,8 @@ Namespace Global.WicServicesStandIn
                 Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(element.InnerText, value)
                 Return value
             End If
+            ' A date the client sends as text ("12/15/2026") where the manager takes a Date converts as VB converts it.
+            If type Is GetType(Date) AndAlso Not element.InnerText.Contains("T") Then Return CDate(element.InnerText)
             Return Serializer(type, element.LocalName, element.NamespaceURI).Deserialize(Standalone(element))
         End Function
 
