@@ -1,6 +1,6 @@
 ' A small working stand-in for the Infragistics WinForms controls, written for this project.
-' Infragistics.Win.UltraWinSchedule: UltraCalendarCombo is a DateTimePicker that may be empty
-' (its Value is then DBNull); UltraCalendarInfo keeps the active day, the date range, the days
+' Infragistics.Win.UltraWinSchedule: UltraCalendarCombo is a DateTimePicker that may be empty (its Value is then DBNull), takes a date typed as text and drops down a month of its own;
+' UltraCalendarInfo keeps the active day, the date range, the days
 ' and their notes; UltraCalendarLook keeps the day colours; UltraMonthViewMulti is a
 ' MonthCalendar and UltraMonthViewSingle draws one month with its notes.
 
@@ -551,8 +551,10 @@ Namespace Infragistics.Win.UltraWinSchedule
         Private mNullDateLabel As String = ""
         Private mReadOnly As Boolean
         Private mSettingValue As Boolean
-        ''' <summary>True while the drop-down calendar is open: a date picked there fills an empty box.</summary>
+        ''' <summary>True while the drop-down calendar is open.</summary>
         Private mDroppedDown As Boolean
+        ''' <summary>The text typed since the box took focus (Nothing when none): shown as typed, the Value once it reads as a date.</summary>
+        Private mTyped As String
         Private ReadOnly mAppearance As AppearanceHolder
 
         Public Event BeforeDropDown As CancelEventHandler
@@ -640,7 +642,9 @@ Namespace Infragistics.Win.UltraWinSchedule
 
         ''' <summary>Shows the date in Format, or the null label when there is no date.</summary>
         Private Sub ShowFormat()
-            If mIsNull Then
+            If mTyped IsNot Nothing Then
+                MyBase.CustomFormat = If(mTyped = "", " ", "'" & mTyped & "'")
+            ElseIf mIsNull Then
                 MyBase.CustomFormat = If(mNullDateLabel = "", " ", "'" & mNullDateLabel.Replace("'", "") & "'")
             Else
                 MyBase.CustomFormat = mFormat
@@ -651,6 +655,10 @@ Namespace Infragistics.Win.UltraWinSchedule
         ''' <summary>The date, or DBNull when empty. Nothing, DBNull and "" empty it.</summary>
         Public Shadows Property Value() As Object
             Get
+                If mTyped IsNot Nothing Then
+                    If mTyped.Trim() = "" Then Return DBNull.Value
+                    If Microsoft.VisualBasic.IsDate(mTyped) Then Return CDate(mTyped).Date
+                End If
                 If mIsNull Then Return If(mOutside.HasValue, CObj(mOutside.Value), DBNull.Value)
                 ' A date picked or typed is the day alone, unless the format shows the time.
                 Return If(mFormat.ToLowerInvariant().Contains("h"), MyBase.Value, MyBase.Value.Date)
@@ -658,6 +666,7 @@ Namespace Infragistics.Win.UltraWinSchedule
             Set(ByVal v As Object)
                 Dim wasNull As Boolean = mIsNull
                 Dim old As DateTime = MyBase.Value
+                mTyped = Nothing
                 If v Is Nothing OrElse TypeOf v Is DBNull OrElse (TypeOf v Is String AndAlso CStr(v).Trim() = "") Then
                     mIsNull = True
                     mOutside = Nothing
@@ -690,6 +699,7 @@ Namespace Infragistics.Win.UltraWinSchedule
         ''' <summary>The date as shown, "" when empty; setting "" empties the box.</summary>
         Public Overrides Property Text() As String
             Get
+                If mTyped IsNot Nothing Then Return mTyped
                 If mIsNull Then Return ""
                 Return MyBase.Value.ToString(mFormat)
             End Get
@@ -706,7 +716,7 @@ Namespace Infragistics.Win.UltraWinSchedule
             Focus()
         End Sub
 
-        ''' <summary>A date picked or typed fills an empty box.</summary>
+        ''' <summary>A date stepped with the arrow keys fills an empty box.</summary>
         Private Sub TakeInput()
             If mIsNull AndAlso Not mSettingValue Then
                 mIsNull = False
@@ -725,10 +735,58 @@ Namespace Infragistics.Win.UltraWinSchedule
             MyBase.OnValueChanged(e)
         End Sub
 
+        ''' <summary>Digits and separators typed are the box's text, as in a text box.</summary>
+        Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
+            If Not mReadOnly AndAlso (Char.IsDigit(e.KeyChar) OrElse "/-. ".IndexOf(e.KeyChar) >= 0) Then
+                ' Not handed to the base picker, which would change the date part by part.
+                mTyped = If(mTyped, "") & e.KeyChar
+                e.Handled = True
+                ShowFormat()
+                Return
+            End If
+            MyBase.OnKeyPress(e)
+        End Sub
+
+        ''' <summary>The typed text becomes the Value (or the box empties) when the box is left.</summary>
+        Private Sub TakeTyped()
+            If mTyped Is Nothing Then Return
+            Dim t As String = mTyped
+            mTyped = Nothing
+            If t.Trim() = "" Then
+                Value = DBNull.Value
+            ElseIf Microsoft.VisualBasic.IsDate(t) Then
+                Value = CDate(t)
+            Else
+                ShowFormat()
+            End If
+        End Sub
+
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            TakeTyped()
+            MyBase.OnLeave(e)
+        End Sub
+
+        Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+            TakeTyped()
+            MyBase.OnLostFocus(e)
+        End Sub
+
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
             If mReadOnly Then
                 e.Handled = True
                 e.SuppressKeyPress = True
+                Return
+            End If
+            If e.KeyCode = Keys.Back AndAlso Not String.IsNullOrEmpty(mTyped) Then
+                mTyped = mTyped.Substring(0, mTyped.Length - 1)
+                ShowFormat()
+                e.Handled = True
+                Return
+            End If
+            If e.KeyCode = Keys.Enter Then TakeTyped()
+            If e.KeyCode = Keys.F4 Then
+                ShowMonth()
+                e.Handled = True
                 Return
             End If
             If (e.KeyCode = Keys.Delete OrElse e.KeyCode = Keys.Back) AndAlso AllowNull AndAlso Not e.Handled Then
@@ -740,7 +798,63 @@ Namespace Infragistics.Win.UltraWinSchedule
                 Return
             End If
             MyBase.OnKeyDown(e)
-            If Not e.Handled AndAlso ((e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) OrElse e.KeyCode = Keys.Up OrElse e.KeyCode = Keys.Down) Then TakeInput()
+            If Not e.Handled AndAlso (e.KeyCode = Keys.Up OrElse e.KeyCode = Keys.Down) Then TakeInput()
+        End Sub
+
+        ''' <summary>
+        ''' The drop-down month: the base picker's own one raises neither DropDown nor CloseUp through
+        ''' their methods under Mono, so the box shows a MonthCalendar of its own below it.
+        ''' </summary>
+        Private WithEvents mMonth As MonthCalendar
+        Private WithEvents mPopup As ToolStripDropDown
+
+        Private Function ArrowHit(ByVal x As Integer) As Boolean
+            Return x >= ClientSize.Width - SystemInformation.VerticalScrollBarWidth - 2
+        End Function
+
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            If e.Button = MouseButtons.Left AndAlso ArrowHit(e.X) Then
+                If Not mReadOnly AndAlso Enabled Then ShowMonth()
+                Return
+            End If
+            MyBase.OnMouseDown(e)
+        End Sub
+
+        Private Sub ShowMonth()
+            If mPopup IsNot Nothing AndAlso mPopup.Visible Then Return
+            TakeTyped()
+            If mMonth Is Nothing Then
+                mMonth = New MonthCalendar() With {.MaxSelectionCount = 1, .TitleBackColor = SystemColors.Highlight, .TitleForeColor = SystemColors.HighlightText}
+                mPopup = New ToolStripDropDown() With {.Padding = Padding.Empty, .AutoSize = False}
+                mPopup.Items.Add(New ToolStripControlHost(mMonth) With {.Margin = Padding.Empty, .Padding = Padding.Empty, .AutoSize = False})
+            End If
+            ' The calendar sizes itself to its font once hosted: the popup takes that size.
+            mPopup.Items(0).Size = mMonth.Size
+            mPopup.Size = New Size(mMonth.Width + 2, mMonth.Height + 2)
+            mMonth.MinDate = MinDate
+            mMonth.MaxDate = MaxDate
+            Dim d As Object = Value
+            If TypeOf d Is DateTime AndAlso CDate(d) >= MinDate AndAlso CDate(d) <= MaxDate Then mMonth.SetDate(CDate(d))
+            OnDropDown(EventArgs.Empty)
+            mPopup.Show(Me, New Point(0, Height))
+        End Sub
+
+        ''' <summary>A day clicked, or the Today link, is the Value; the month closes.</summary>
+        Private Sub mMonth_DateSelected(ByVal sender As Object, ByVal e As DateRangeEventArgs) Handles mMonth.DateSelected
+            Value = e.Start.Date
+            mPopup.Close()
+        End Sub
+
+        Private Sub mMonth_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles mMonth.MouseDown
+            If mMonth.HitTest(e.Location).HitArea = MonthCalendar.HitArea.TodayLink Then
+                Value = mMonth.TodayDate.Date
+                mPopup.Close()
+            End If
+        End Sub
+
+        Private Sub mPopup_Closed(ByVal sender As Object, ByVal e As ToolStripDropDownClosedEventArgs) Handles mPopup.Closed
+            OnCloseUp(EventArgs.Empty)
+            Focus()
         End Sub
 
         Protected Overridable Sub OnBeforeDropDown(ByVal e As CancelEventArgs)
@@ -763,7 +877,6 @@ Namespace Infragistics.Win.UltraWinSchedule
             mDroppedDown = False
             MyBase.OnCloseUp(e)
             If mReadOnly Then Return
-            TakeInput()
             OnAfterCloseUp(e)
         End Sub
     End Class
