@@ -21,7 +21,7 @@ Partial Public Class frmParticipantList
     Private mBrokenRules As New DRALENIA.BPDS.Rules
     ''' <summary>
     ''' Read once when the form is created, so a later change to the staff member's location is not
-    ''' seen by this instance.
+    ''' seen by this instance. Kept as the location has them ("011"), as the searches send them.
     ''' </summary>
     Private mCurrentClinicId As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.ClinicId
     Private mCurrentAgencyId As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId

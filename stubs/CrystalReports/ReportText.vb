@@ -78,9 +78,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Next
         End Sub
 
-        ''' <summary>Prints the text of the report, as many lines a page as fit.</summary>
+        ''' <summary>Prints the text of the report, as many lines a page as fit; a line wider than the page goes on
+        ''' in the next ones.</summary>
         Friend Sub Print(ByVal report As ReportDocument, ByVal copies As Integer, ByVal collated As Boolean)
-            Dim lines As New Queue(Of String)(Render(report, False).Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None))
+            Dim lines As New Queue(Of String)(Render(report, False).Replace(vbTab, "  ").Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None))
+            Dim rest As String = Nothing
             Dim options As PrintOptions = report.PrintOptions
             Using document As New System.Drawing.Printing.PrintDocument()
                 document.DocumentName = report.Title
@@ -94,11 +96,14 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     AddHandler document.PrintPage,
                         Sub(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
                             Dim y As Single = e.MarginBounds.Top
-                            Do While lines.Count > 0 AndAlso y + font.GetHeight(e.Graphics) <= e.MarginBounds.Bottom
-                                e.Graphics.DrawString(lines.Dequeue(), font, System.Drawing.Brushes.Black, e.MarginBounds.Left, y)
+                            Dim perLine As Integer = Math.Max(20, CInt(Math.Floor(e.MarginBounds.Width * 10 / e.Graphics.MeasureString(New String("M"c, 10), font).Width)))
+                            Do While (rest IsNot Nothing OrElse lines.Count > 0) AndAlso y + font.GetHeight(e.Graphics) <= e.MarginBounds.Bottom
+                                Dim line As String = If(rest, lines.Dequeue())
+                                rest = If(line.Length > perLine, line.Substring(perLine), Nothing)
+                                e.Graphics.DrawString(line.Substring(0, Math.Min(perLine, line.Length)), font, System.Drawing.Brushes.Black, e.MarginBounds.Left, y)
                                 y += font.GetHeight(e.Graphics)
                             Loop
-                            e.HasMorePages = lines.Count > 0
+                            e.HasMorePages = rest IsNot Nothing OrElse lines.Count > 0
                         End Sub
                     document.Print()
                 End Using

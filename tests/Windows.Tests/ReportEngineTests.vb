@@ -29,4 +29,29 @@ Public Class ReportEngineTests
         Directory.Delete(folder, True)
     End Sub
 
+    ''' <summary>P4: the day's appointment listing (005 frmViewAppointments, Print Schedule) through the shipped
+    ''' stand-in definition: each appointment's date, time and member are in its listing.</summary>
+    <Fact>
+    Public Sub TheDaysAppointmentListingHoldsEachAppointment()
+        Dim items As New WIC.Calendar.ScheduleListItems()
+        For Each a In {({"1030", "GARCIA MARIA"}), ({"1100", "GARCIA ANA"})}
+            Dim item As New WIC.Calendar.ScheduleListItem()
+            item.Date = #12/15/2026# : item.Time = a(0) : item.MemberName = a(1) : item.StateWicId = "00000002"
+            items.Add(item)
+        Next
+        Dim output As String = Path.Combine(Path.GetTempPath(), "wic-listing-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Dim definition As New WIC.Windows.Calendar.ApptsForDateReportDefinition(items, New IReportParameter() {New ReportParameter("parReportName", "Appointment Listing for 12/15/2026")})
+        ' The runner's base folder has no closing separator, which the definition's own path needs.
+        definition.ReportPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Reports", "rptAppointmentforDateListing.rpt")
+
+        Dim engine As New ReportEngine()
+        engine.CreateReport(definition, New PDFOutputSettings(output))
+
+        Dim text As String = File.ReadAllText(output)
+        Assert.Contains("parReportName: Appointment Listing for 12/15/2026", text)
+        Assert.Contains("2026-12-15T00:00:00" & vbTab & "1030", text)
+        Assert.Contains("GARCIA ANA", text)
+        File.Delete(output)
+    End Sub
+
 End Class

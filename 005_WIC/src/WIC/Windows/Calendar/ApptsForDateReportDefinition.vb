@@ -35,8 +35,8 @@ Namespace WIC.Windows.Calendar
             ' An upper bound of 11 gives twelve slots, 0 to 11. Adding a mapping at index 12 needs
             ' this bound raised, or it throws IndexOutOfRangeException.
             Dim fieldMappings(11) As TTXFieldMapping
-            ' ScheduleDate is mapped to the field named Date; the other names match on both sides.
-            fieldMappings(0) = New TTXFieldMapping("ScheduleDate", "Date")
+            ' The names match on both sides.
+            fieldMappings(0) = New TTXFieldMapping("Date", "Date")
             fieldMappings(1) = New TTXFieldMapping("Time", "Time")
             fieldMappings(2) = New TTXFieldMapping("TypeId", "TypeId")
             fieldMappings(3) = New TTXFieldMapping("Typedescription", "Typedescription")
