@@ -54,4 +54,19 @@ Public Class ApplicationManagerTests
         Assert.False(security.GetUserProfile("clerk4").IsLockedOut)
     End Sub
 
+    <Fact>
+    Public Sub AChangedPasswordIsSavedAndTheOldOneKeptInTheHistory()
+        AddUser("clerk5", Today.AddYears(1))
+        Dim security As New WIC.Security.SecurityManager
+        ' What PasswordChanger hands to the security agent, offline.
+        Dim profile As WIC.Security.UserProfile = security.GetUserProfile("clerk5")
+        profile.OldPassword = profile.Password
+        profile.Password = New ApplicationManager().Encrypt("Changed456")
+        profile.PwdChangeNextLogin = False
+        security.SaveUserPassword(profile)
+
+        Assert.Equal(LoginResultType.Success, ApplicationManager.LoginAutomatically("clerk5", "Changed456").ResultType)
+        Assert.Equal(New ApplicationManager().Encrypt("Secret123"), mServer.NewHelper().ExecuteScalar("SELECT PASSWORD FROM PASSWORDHISTORY WHERE USERID = 'clerk5'"))
+    End Sub
+
 End Class
