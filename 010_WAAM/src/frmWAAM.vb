@@ -18,7 +18,7 @@ Public Class frmWAAM
 
 #Region " Constructor "
     Dim ShortcutFolder As String = ""
-    Dim InstallFolder As String = ""
+    Dim InstallFolder As String = Application.StartupPath
 
     Public Sub New()
         InitializeComponent()
@@ -29,8 +29,8 @@ Public Class frmWAAM
         ' Documents and Settings layout.
         If Environment.OSVersion.ToString.IndexOf("5.1") > 0 Or Environment.OSVersion.ToString.IndexOf("5.2") > 0 Or Environment.OSVersion.ToString.IndexOf("6.0") > 0 Then
 
-            ' Without this folder InstallFolder stays empty, and the list below is loaded from
-            ' Shortcuts.xml in the current directory.
+            ' Without this folder InstallFolder stays the program's own folder, where the list
+            ' below is loaded from Shortcuts.xml.
             If Directory.Exists("C:\Documents and Settings\All Users\garvanex\WIC\bin") Then
                 InstallFolder = "C:\Documents and Settings\All Users\garvanex\WIC\bin"
                 'XP issue can't find shortcuts.xml
@@ -66,7 +66,7 @@ Public Class frmWAAM
         If Environment.OSVersion.ToString.IndexOf("5.1") > 0 Or Environment.OSVersion.ToString.IndexOf("5.2") > 0 Or Environment.OSVersion.ToString.IndexOf("6.0") > 0 Then
             ShortcutFolder = "C:\Documents and Settings\All Users\Start Menu\Programs\WIC Applications\"
         Else
-            ShortcutFolder = "C:\ProgramData\Microsoft\Windows\Start Menu\Programs\WIC Applications\"
+            ShortcutFolder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartMenu), "Programs", "WIC Applications")
         End If
         ' This must come after the rewrites so the list reads the updated paths.
         Me.Shortcuts = WAAM.Shortcuts.Load(Path.Combine(InstallFolder, "Shortcuts.xml"))
@@ -145,13 +145,6 @@ Public Class frmWAAM
     Private Sub Finish(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOk.Click
         Try
             Me.Cursor = Cursors.WaitCursor
-            If Environment.OSVersion.ToString.IndexOf("5.1") > 0 Or Environment.OSVersion.ToString.IndexOf("5.2") > 0 Or Environment.OSVersion.ToString.IndexOf("6.0") > 0 Then
-                InstallFolder = "C:\Documents and Settings\All Users\garvanex\WIC\bin"
-                ShortcutFolder = "C:\Documents and Settings\All Users\Start Menu\Programs\WIC Applications\"
-            Else
-                InstallFolder = "C:\users\public\GARVANEX\WIC\bin\"
-                ShortcutFolder = "C:\ProgramData\Microsoft\Windows\Start Menu\Programs\WIC Applications\"
-            End If
             Dim sShortcut As String
             Dim oShortcut As ShellShortcut
             Dim oListItem As ListViewItem
@@ -185,6 +178,7 @@ Public Class frmWAAM
     Private Sub frmWAAM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Load clicks OK at once, so the initial check states are applied and the application
         ' exits without waiting for the user.
+        CreateItems()
         cmdOk.PerformClick()
     End Sub
 
