@@ -7809,11 +7809,14 @@ CREATE TABLE V_STAFFINGASSIGNMENTS (
 );
 
 -- V_USERLOCATIONS: WIC/Security/Mapping/UserLocationMapping.vb; the locations a user holds a role at
--- (USERLOCATIONROLE), with the clinic's checkout user (SERVICESITE).
+-- (USERLOCATIONROLE), with the agency's and the clinic's names (AGENCY, SERVICESITE), which the location picker shows,
+-- and the clinic's checkout user.
 CREATE VIEW V_USERLOCATIONS AS
-SELECT DISTINCT l.LocationID, l.ServiceSiteID, l.AgencyID, r.USERID AS UserID, s.CHECKOUTUSER AS CheckoutUser
+SELECT DISTINCT l.LocationID, l.ServiceSiteID, l.AgencyID, a.NAME AS AgencyName, s.SERVICESITENAME AS ClinicName,
+       r.USERID AS UserID, s.CHECKOUTUSER AS CheckoutUser
 FROM LOCATION l
 INNER JOIN USERLOCATIONROLE r ON r.LOCATIONID = l.LocationID
+LEFT JOIN AGENCY a ON a.AGENCYID = l.AgencyID
 LEFT JOIN SERVICESITE s ON s.AGENCYID = l.AgencyID AND s.SERVICESITEID = l.ServiceSiteID;
 
 -- V_Roles: WIC/Security/SecurityManager.GetRoles; the roles a user holds at a location (USERLOCATIONROLE), as rows of

@@ -18,6 +18,8 @@ Public Class UserLocationMapping
                 ' UserId uses 20 and CheckoutUser uses 10.
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("ClinicId", "ServiceSiteID", False, "String", DRALENIA.BPDS.DataAccess.DataType.AnsiStringFixedLength, 3))
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("AgencyId", "AgencyID", False, "String", DRALENIA.BPDS.DataAccess.DataType.AnsiStringFixedLength, 3))
+                .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("AgencyName", "AgencyName", False, "String", DRALENIA.BPDS.DataAccess.DataType.AnsiStringFixedLength, 40))
+                .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("ClinicName", "ClinicName", False, "String", DRALENIA.BPDS.DataAccess.DataType.AnsiStringFixedLength, 40))
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("UserId", "UserID", False, "String", DRALENIA.BPDS.DataAccess.DataType.AnsiStringFixedLength, 20))
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("CheckoutUser", "CheckoutUser", False, "String", DRALENIA.BPDS.DataAccess.DataType.AnsiStringFixedLength, 10))
             End With
