@@ -39,4 +39,11 @@ Public Class WebServicesTests
         Assert.Equal(HttpStatusCode.Unauthorized, CType(refused.Response, HttpWebResponse).StatusCode)
     End Sub
 
+    <Fact>
+    Public Sub SelectClinicFindsAClinicOnlineUnlessTheCentralDatabaseFlagsItOffline()
+        ' What Select Clinic (X3) asks: North Clinic has no offline flag, here or at the central server.
+        Assert.Equal(WIC.Common.ClinicStatusWithLocks.Online, Instance.SystemServicesAgent.GetClinicStatus("010", "012"))
+        Assert.False(Instance.SystemServicesAgent.IsClinicOnline("010", "011"))
+    End Sub
+
 End Class

@@ -1,7 +1,8 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.SystemService: the operations of SystemService that the manager serves under another name, written from
 ' their callers: the process control dates of the financial reports (038 FNS798Statement) are 022 SystemManager's
-' GetProcessControlInformation.
+' GetProcessControlInformation; whether a clinic is online (IsClinicOnline, which Select Clinic and the start ask) is
+' what the agent's offline branch answers: not flagged offline in the database (SystemManager.ClinicIsOffline).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -9,6 +10,10 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function GetProcessControlInfo() As WIC.Utilities.ProcessControl
             Return New WIC.Utilities.SystemManager().GetProcessControlInformation()
+        End Function
+
+        Public Function IsClinicOnline(ByVal agencyId As String, ByVal serviceSiteId As String) As Boolean
+            Return Not New WIC.Utilities.SystemManager().ClinicIsOffline(agencyId, serviceSiteId, True)
         End Function
 
     End Class
