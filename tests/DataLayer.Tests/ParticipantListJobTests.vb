@@ -77,4 +77,20 @@ Public Class ParticipantListJobTests
         Assert.Equal({"80000002"}, agent.GetOnSiteList("010-011", "", True).Cast(Of OnSiteListItem)().Select(Function(i) i.StateWicId))
     End Sub
 
+    <Fact>
+    Public Sub UnlockLockedHouseholdListsTheAgencysOpenLocksAndUnlocksOne()
+        ' What frmUnlockLockedHousehold (X3) shows and does: the open household locks of the agency, one unlocked.
+        AddMember("90000071", "90000071", "Ngata", "Aroha", "02/01/2024", "C")
+        AddMember("90000072", "90000072", "Ngata", "Mere", "02/01/2024", "C")
+        Dim manager As New ParticipantManager()
+        manager.CreateHouseholdLock("90000071", "90000071", "clinic1", "WS1")
+        manager.CreateHouseholdLock("90000072", "90000072", "clinic1", "WS1")
+        Dim agent As ParticipantServicesAgent = Instance.ParticipantServicesAgent
+
+        agent.UnlockHousehold("90000071", False)
+
+        Dim locked As DataTable = agent.GetLockedHouseholds("010").Tables(0)
+        Assert.Equal({"90000072"}, locked.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("HouseholdId"))).Where(Function(h) h.StartsWith("9000007")).ToArray())
+    End Sub
+
 End Class
