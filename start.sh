@@ -36,9 +36,10 @@ services=$!
 trap 'kill $server $services 2>/dev/null' EXIT
 for _ in $(seq 50); do grep -q listening SqlServerStandIn.log && grep -q listening WicServicesStandIn.log && break; sleep 0.2; done
 
-# WicApploader ends once it has started the program; the session manager stays in the tray until log-off.
+# WicApploader ends once it has started the program; the session manager stays in the tray until log-off. A software
+# update (S4) ends the session manager after starting WicApploader again: the script waits while either runs.
 args="${*:2}"
-run="mono WicApploader.exe ${1:-ParticipantList.exe} ${args:-clinic}; while pgrep -f '[W]icSessionManager[.]exe' >/dev/null; do sleep 1; done"
+run="mono WicApploader.exe ${1:-ParticipantList.exe} ${args:-clinic}; while pgrep -f '^[^ ]*mono[^ ]* ([^ ]*/)?Wic(SessionManager|Apploader)[.]exe' >/dev/null; do sleep 1; done"
 if [ -n "${DISPLAY:-}" ]; then
     bash -c "$run"
 else
