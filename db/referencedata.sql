@@ -1191,6 +1191,9 @@ INSERT INTO REBATESUPPLIER (SUPPLIERID, SUPPLIERNAME, ADDRESS1, CITY, STATECD, Z
 -- supplier added in the windows takes the next id after the ones above.
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Fund', 2);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('REBATESUPPLIER', 1);
+-- The last location id handed out (GetNextValue 'Location'): an agency saved in its settings window gets its own
+-- agency-level location after the two above.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Location', 2);
 -- PROCESSCONTROL: the one row of the process control dates (022 SystemManager.GetProcessControlInformation; the fund,
 -- report and month-end windows, 041 RollDates) from the database's making: the month now is the current month end, the
 -- quarters, halves and years are calendar ones and federal (and state) ones beginning in October; FMYR is that fiscal year.
