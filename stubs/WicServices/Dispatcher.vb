@@ -126,10 +126,14 @@ Namespace Global.WicServicesStandIn
                 If method.ReturnType IsNot GetType(Void) Then
                     Dim wire As Type = If(proxy Is Nothing, method.ReturnType, proxy.ReturnType)
                     ' A manager's plain text answer goes as the server's XML answer of it, which the clients read
-                    ' with Translator.fromXML (an answer that is XML already goes as it is).
-                    If TypeOf result Is String AndAlso Not CStr(result).TrimStart().StartsWith("<") AndAlso
+                    ' with Translator.fromXML (an answer that is XML already, or empty, goes as it is).
+                    If TypeOf result Is String AndAlso CStr(result) <> "" AndAlso Not CStr(result).TrimStart().StartsWith("<") AndAlso
                        Not GetType(System.Web.Services.WebService).IsAssignableFrom(method.ReflectedType) AndAlso
-                       Not Answers.XmlSerialized.Contains(service & "." & operation) Then result = Global.WIC.ServiceAgents.Converter.DataSetToXml(result)
+                       Not Answers.XmlSerialized.Contains(service & "." & operation) Then
+                        Dim xml As String = Nothing
+                        Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(CObj(result), xml)
+                        result = xml
+                    End If
                     WriteElement(writer, operation & "Result", ns, ToWire(result, wire), wire)
                 End If
                 Dim proxyOut() As ParameterInfo = If(proxy Is Nothing, parameters, proxy.GetParameters()).Where(Function(q) q.ParameterType.IsByRef).ToArray()
