@@ -1,0 +1,56 @@
+Imports DRALENIA.BPDS.DataAccess
+Imports WIC.ServiceAgents
+Imports WIC.Vendor
+
+''' <summary>
+''' Jobs of VendorList (040) that the state office does online: through the vendor service's SOAP client as the
+''' windows call it, against the central web services stand-in and its database.
+''' </summary>
+Public Class VendorListOnlineJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    ''' <summary>V5: a telephone call logged for a vendor (frmTelephoneCall) is saved as a call and a type 51 event.</summary>
+    <Fact>
+    Public Sub ATelephoneCallIsLoggedAsAnEventOfTheVendor()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('321', 'Elm Grocery', '3')")
+        Dim telephoneCall As New TelephoneCall With {.VendorId = "321", .CallDate = Date.Today, .Comments = "Owner asked about renewal", .Type = "Own"}
+        Dim xml As String = Nothing
+        Call New Translator().toXML(telephoneCall, xml)
+
+        ServiceInstance.VendorServices().SaveTelephoneCallEvent(Date.Today, "Telephone Call", xml)
+
+        Assert.Equal("Owner asked about renewal", central.ExecuteScalar("SELECT COMMENTS FROM TELEPHONECALL WHERE VENDORID = '321'"))
+        Assert.Equal(1L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EVENT WHERE VENDORID = '321' AND TYPE = 51")))
+    End Sub
+
+    ''' <summary>V6: an annual training scheduled (frmScheduleGroupTraining) is saved for each vendor chosen.</summary>
+    <Fact>
+    Public Sub TrainingIsScheduledForEachVendorChosen()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('331', 'Oak Market', '3')")
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('332', 'Pine Market', '3')")
+        Dim vendors As New VendorTrainingListItems
+        vendors.Add(New VendorTrainingListItem With {.VendorId = "331"})
+        vendors.Add(New VendorTrainingListItem With {.VendorId = "332"})
+        Dim training As New TrainingScheduledItem With {.TrainingType = "1", .EventDate = Date.Today, .Description = "Annual Training Scheduled", .EventType = 40, .ScheduledDate = Date.Today.AddDays(7)}
+        Dim vendorsXml As String = Nothing, trainingXml As String = Nothing, specialXml As String = Nothing
+        Dim translator As New Translator()
+        translator.toXML(vendors, vendorsXml)
+        translator.toXML(training, trainingXml)
+        translator.toXML(New SpecialTrainingItem(), specialXml)
+
+        ServiceInstance.VendorServices().SaveScheduledTraining(vendorsXml, trainingXml, specialXml, False)
+
+        Assert.Equal(2L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM TRAININGSCHEDULED WHERE VENDORID IN ('331', '332') AND TRAININGTYPE = '1'")))
+        Assert.Equal(2L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EVENT WHERE VENDORID IN ('331', '332') AND TYPE = 40")))
+    End Sub
+
+End Class
