@@ -219,7 +219,7 @@ Public Class frmStaffingAssignments
             locationList.Sort("ClinicName")
 
             ' Only in Add mode and only with this permission, locations whose agency and clinic
-            ' pair is missing from the clinic list are hidden. Agency "00" is always kept.
+            ' pair is missing from the clinic list are hidden. The state office's agency is always kept.
             If mFormMode = WIC.Windows.Common.FormModeTypeEnum.Add Then
                 If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Create, _
                     FeatureTypeEnum.uclsTreeLocation_Staff_Assignments_Inactivate_LocationWithFutureEndDate) Then
@@ -228,7 +228,7 @@ Public Class frmStaffingAssignments
                     Dim aclinics As Ralrivel.DataSynchronizationMIMETO.MIMETO_Clinics = dataSyncServicesMIMETOAgent.MIMETO_ClinicsGetAll(True)
                     Dim inactivate As New Locations
                     For Each l As Location In locationList
-                        If l.AgencyId = "00" Then Continue For
+                        If l.AgencyId = WIC.LocalCache.BusinessRules.StateOfficeAgencyId() Then Continue For
                         If Not aclinics.IsInList(l.AgencyId, l.ClinicId) Then inactivate.Add(l)
                     Next
 

@@ -42,10 +42,14 @@ Namespace Global.WicServicesStandIn
             If XmlSerialized.Contains(If(Current, "")) Then Return WIC.Common.Utilities.FromObjectToXML(value)
             Dim xml As String = Nothing
             If TypeOf value Is DataTable Then
-                ' One table as the XML of a DataSet that holds a copy of it.
-                Dim data As New DataSet()
-                data.Tables.Add(CType(value, DataTable).Copy())
-                value = data
+                ' One table as its own XML with its schema, which names it the main table: a DataTable's ReadXml
+                ' (Mono's takes no table from a DataSet's XML) and a DataSet's both read it.
+                Dim table As DataTable = CType(value, DataTable).Copy()
+                If table.TableName = "" Then table.TableName = "Table"
+                Using text As New StringWriter()
+                    table.WriteXml(text, XmlWriteMode.WriteSchema)
+                    Return text.ToString()
+                End Using
             End If
             If TypeOf value Is DataSet Then
                 Using text As New StringWriter()
@@ -66,13 +70,15 @@ Namespace Global.WicServicesStandIn
 
         ''' <summary>
         ''' A value of the type from the text a caller sent: written by Translator (a business object or collection) or
-        ''' as a DataSet's XML (what FromObjectToXML writes the Dispatcher reads with FromXMLToObject).
+        ''' as a DataSet's or a DataTable's XML (what FromObjectToXML writes the Dispatcher reads with FromXMLToObject).
         ''' </summary>
         Public Function FromText(ByVal text As String, ByVal type As Type) As Object
             Dim value As Object = Activator.CreateInstance(type)
             If text = "" Then Return value
             If TypeOf value Is DataSet Then
                 CType(value, DataSet).ReadXml(New StringReader(text))
+            ElseIf TypeOf value Is DataTable Then
+                CType(value, DataTable).ReadXml(New StringReader(text))
             ElseIf TypeOf value Is DRALENIA.BPDS.BusinessObjectCollection Then
                 Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(text, CType(value, DRALENIA.BPDS.BusinessObjectCollection))
             Else

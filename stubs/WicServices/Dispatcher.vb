@@ -212,7 +212,7 @@ Namespace Global.WicServicesStandIn
         End Function
 
         ''' <summary>
-        ''' A parameter from its element: a business object, collection or DataSet that the client sends as XML text
+        ''' A parameter from its element: a business object, collection, DataSet or DataTable that the client sends as XML text
         ''' is read from that text (Answers.FromText), anything else with XmlSerializer.
         ''' </summary>
         Private Shared Function FromWire(ByVal element As XmlElement, ByVal type As Type) As Object
@@ -234,7 +234,8 @@ Namespace Global.WicServicesStandIn
             ' namespace), as XML text; those are read back the same way.
             If isText AndAlso element.InnerText.Contains("xmlns:xsi=") Then Return Global.WIC.Common.Utilities.FromXMLToObject(element.InnerText, type)
             If isText AndAlso (GetType(BusinessObject).IsAssignableFrom(type) OrElse
-                    GetType(BusinessObjectCollection).IsAssignableFrom(type) OrElse GetType(DataSet).IsAssignableFrom(type)) Then
+                    GetType(BusinessObjectCollection).IsAssignableFrom(type) OrElse GetType(DataSet).IsAssignableFrom(type) OrElse
+                    type Is GetType(DataTable)) Then
                 Return Answers.FromText(element.InnerText, type)
             End If
             ' Any other object the agent writes with Translator.toXML (NonWicWomanInfantInfo) is read with its fromXML.

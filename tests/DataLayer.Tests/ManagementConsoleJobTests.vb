@@ -59,4 +59,22 @@ Public Class ManagementConsoleJobTests
         Assert.Equal(10, CType(settings(0), WIC.Common.SecuritySetting).PwdMinimumLength)
     End Sub
 
+    <Fact>
+    Public Sub AClinicTakenAlongWithADownloadableClinicIsListedAndSaved()
+        ' As frmClinicToDownload lists the downloadable clinics, links another one to the first and reads it back.
+        Dim agent As New DataSyncServicesMIMETOAgent(True)
+        Dim clinics As DataTable = agent.MIMETO_ClinicsGetGeneralList(True)
+        Assert.True(clinics.Rows.Count >= 2)
+        Dim selected As String = clinics.Rows(0)("MIMETOClinicID").ToString()
+        Dim other As String = clinics.Rows(1)("MIMETOClinicID").ToString()
+        Dim links As New DataTable("MIMETO_SkeletonsForSelectedClinic")
+        links.Columns.Add("SelectedClinicID", GetType(String))
+        links.Columns.Add("SkeletonClinicID", GetType(String))
+        links.Rows.Add(selected, other)
+
+        agent.MIMETO_SkeletonsForSelectedClinicInsert(links)
+
+        Assert.True(agent.MIMETO_SkeletonsForSelectedClinicGetBySelectedClinicID(selected).IsSkeletonForASelectedClinic(selected, other))
+    End Sub
+
 End Class
