@@ -816,6 +816,10 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('DOCMNTLANG', '3', 'English', 1, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('HOWHEARD', '1', 'Friend or relative', 1, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('HOWHEARD', '2', 'Doctor or clinic', 2, 'Y', 'Y', 'N');
+-- The dictionary categories the state keeps up in the reference utility (066 frmManagerReferenceDictionaryItems lists
+-- the STATEDEFINED ones; VALUETYPE 'A' takes letters, else digits, of VALUELENGTH at most).
+INSERT INTO REFDICTIONARYCATEGORY (CATEGORY, DESCRIPTION, STATEDEFINED, VALUETYPE, VALUELENGTH) VALUES ('HOWHEARD', 'How the applicant heard of WIC', 'Y', 'N', 2);
+INSERT INTO REFDICTIONARYCATEGORY (CATEGORY, DESCRIPTION, STATEDEFINED, VALUETYPE, VALUELENGTH) VALUES ('EDULEVEL', 'Education level', 'Y', 'N', 2);
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('INITIALCONTACTTYPE', '1', 'Walk-in', 1, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('INITIALCONTACTTYPE', '2', 'Telephone', 2, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('ISSUEFREQ', 'M', 'Monthly', 1, 'Y', 'Y', 'N');
@@ -1469,10 +1473,14 @@ INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UseTwoM
 -- F2 risk factors (062 frmCertificationRiskFactors and ctlRiskFactors read RISKFACTORREFERENCE by WIC category, age
 -- category, the amount of breastfeeding of the woman's or infant's infants ('4' = none, also when there are none) and
 -- dates; 055 ParticipantUtils.GetAgeCategory reads AGECATEGORY): one age category per WIC category (infants in months,
--- others in years), and for each category a few nutrition risks a CPA assigns, with its priority (P, B and I priority
--- 1 medical risks, C 3, N 6; dietary risk 401 P/B/I 4, C 5, N 6; the default food package priority the same);
+-- others in years; an infant takes the first that fits, '1'; the infants' food package names (050 FoodPackageName) are
+-- keyed on the infant categories from 0, 1 and 4 months, so those two follow it), and for each category a few
+-- nutrition risks a CPA assigns, with its priority (P, B and I priority 1 medical risks, C 3, N 6; dietary risk 401
+-- P/B/I 4, C 5, N 6; the default food package priority the same);
 -- failure to thrive (134) marks the certification high risk.
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'I', 'Infant', 'M', 0, 11, 1, 'Y');
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('2', 'I', 'Infant 1-3 months', 'M', 1, 3, 2, 'Y');
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('4', 'I', 'Infant 4-5 months', 'M', 4, 5, 3, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'C', 'Child', 'Y', 1, 4, 1, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'P', 'Pregnant woman', 'Y', 10, 55, 1, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'B', 'Breastfeeding woman', 'Y', 10, 55, 1, 'Y');

@@ -61,7 +61,8 @@ Public Enum FormModeTypeEnum
     ADDITION_MODE = fmtAdd
     CHANGE_MODE_PROSPECTIVE = fmtEdit
     CHANGE_MODE_RETROACTIVE = fmtView
-    UPDATE_MODE = fmtEdit
+    ' The reference dictionary's Add opens its item window in UPDATE_MODE, a new item; EDIT_MODE edits one.
+    UPDATE_MODE = fmtAdd
     EDIT_MODE = fmtEdit
     Manage = fmtEdit
     Write = fmtEdit
