@@ -3481,8 +3481,8 @@ CREATE TABLE REBATEINVOICE (
     INVOICEID decimal(18,2) NOT NULL,
     SUPPLIERID decimal(18,2) NULL,
     INVOICEDT datetime NULL,
-    REDEEMEDYR decimal(18,2) NULL,
-    REDEEMEDMO decimal(18,2) NULL,
+    REDEEMEDYR int NULL,
+    REDEEMEDMO int NULL,
     ADJTOINVOICEID decimal(18,2) NULL,
     INVOICEUNITS decimal(18,2) NULL,
     INVOICEAMT decimal(18,2) NULL,
@@ -3516,6 +3516,71 @@ CREATE TABLE REBATEINVOICEITEM (
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (INVOICEID, INVOICESEQ)
+);
+
+-- REBATEEXTRACT: 049 DBRebateExtract (a row for each redeemed food instrument item a rebate invoice counts)
+CREATE TABLE REBATEEXTRACT (
+    SUPPLIERID int NULL,
+    AGREEMENTID int NULL,
+    SCHEDULEID int NULL,
+    PRODUCTID int NULL,
+    INVOICEID int NULL,
+    BASEFOODCATEGORYID varchar(10) NULL,
+    UOMCD varchar(10) NULL,
+    ISSUEYR int NULL,
+    ISSUEMO int NULL,
+    REDEEMEDYR int NULL,
+    REDEEMEDMO int NULL,
+    REBATEPERUNIT decimal(18,4) NULL,
+    SERIALNO varchar(20) NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    FOODINSTRUMENTSETID int NULL,
+    FOODINSTRUMENTID int NULL,
+    ISSUEDDATE datetime NULL,
+    PAIDDATE datetime NULL,
+    PAIDAMT decimal(18,2) NULL,
+    VENDORID varchar(6) NULL,
+    PEERGROUP varchar(10) NULL,
+    PHYSICALZIPCODE varchar(9) NULL,
+    UNITS int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    DISTRIBUTIONITEMID int NULL,
+    FOODINSTRUMENTTYPE varchar(1) NULL,
+    ITEMPRICE decimal(18,2) NULL
+);
+
+-- STATEINVOICEPROFILE: 049 RptRebateInvoice (the state's sender, bank and signature on a rebate invoice's cover letter)
+CREATE TABLE STATEINVOICEPROFILE (
+    STATECD varchar(2) NOT NULL,
+    SIGNATURENAME varchar(50) NULL,
+    SIGNATURETITLE varchar(50) NULL,
+    CONTACTSALUTATION varchar(5) NULL,
+    CONTACTFIRSTNAME varchar(20) NULL,
+    CONTACTLASTNAME varchar(25) NULL,
+    CONTACTTELEPHONE varchar(20) NULL,
+    CONTACTFAXNBR varchar(20) NULL,
+    RETURNADDRESS1 varchar(50) NULL,
+    RETURNADDRESS2 varchar(50) NULL,
+    RETURNCITY varchar(30) NULL,
+    RETURNSTATECD varchar(2) NULL,
+    RETURNZIPCODE varchar(9) NULL,
+    FOOTERLINE1 varchar(70) NULL,
+    FOOTERLINE2 varchar(70) NULL,
+    BANKNAME varchar(50) NULL,
+    BANKADDRESS1 varchar(50) NULL,
+    BANKADDRESS2 varchar(50) NULL,
+    BANKCITY varchar(30) NULL,
+    BANKSTATECD varchar(2) NULL,
+    BANKZIPCODE varchar(9) NULL,
+    BANKCONTACTSALUTATION varchar(5) NULL,
+    BANKCONTACTFIRSTNAME varchar(20) NULL,
+    BANKCONTACTLASTNAME varchar(25) NULL,
+    BANKCONTACTTELEPHONE varchar(20) NULL,
+    BANKABANBR varchar(25) NULL,
+    BANKACCOUNTNBR varchar(25) NULL,
+    REFERENCE varchar(40) NULL,
+    PRIMARY KEY (STATECD)
 );
 
 -- REBATEMFCTRPRODUCT: Mapping/DistributionItemMapping.vb
@@ -9042,7 +9107,8 @@ CREATE TABLE USERESIGN (
     PRIMARY KEY (USERID)
 );
 
--- VENDOR: Mapping/VendorComboItemMapping.vb, Mapping/VendorComboItemMappingWithStatus.vb, Mapping/VendorIdMapping.vb, Mapping/VendorMapping.vb
+-- VENDOR: Mapping/VendorComboItemMapping.vb, Mapping/VendorComboItemMappingWithStatus.vb, Mapping/VendorIdMapping.vb, Mapping/VendorMapping.vb;
+-- PhysicalZipCode: 049 SupplierRebateInvoiceData (the rebate invoice's redeemed food instruments)
 CREATE TABLE VENDOR (
     VENDORID varchar(6) NOT NULL,
     TRADENAME varchar(50) NULL,
@@ -9112,6 +9178,7 @@ CREATE TABLE VENDOR (
     BankEmailAddress varchar(100) NULL,
     Above50PercentVendor varchar(1) NULL,
     APLTYPE varchar(10) NULL,
+    PhysicalZipCode varchar(9) NULL,
     PRIMARY KEY (VENDORID)
 );
 

@@ -349,6 +349,11 @@ Public Class SupplierRebateInvoiceData
 
         Try
             bFirst = True
+            ' Each record object writes on this builder's connection, in its transaction.
+            oInvoice.DBHelper = DBHelper
+            oInvoiceItem.DBHelper = DBHelper
+            oAcctTran.DBHelper = DBHelper
+            oExtract.DBHelper = DBHelper
             oDSet = DBHelper.ExecuteDataSet(sSQL)
             oData = oDSet.Tables(0)
 
@@ -537,6 +542,7 @@ Public Class SupplierRebateInvoiceData
         ' send a rebate account transaction for balance + invoice amount
         Try
             oInvoice = New DBRebateInvoice
+            oInvoice.DBHelper = DBHelper
             ' The begin balance is the previous invoice's end balance, or 0 when none is
             ' found.
             If oInvoice.GetPreviousInvoiceBalance(mSupplierID, mInvoiceID) Then
@@ -552,6 +558,7 @@ Public Class SupplierRebateInvoiceData
                 ' an earlier 25.00 for 35 units gives 5.00 and 5 units. The result can be
                 ' negative.
                 oInvoiceItem = New DBRebateInvoiceItem()
+                oInvoiceItem.DBHelper = DBHelper
                 lAdjToInvoiceID = PreviousInvoiceID
                 oInvoiceItem.InvoiceID = CInt(lAdjToInvoiceID)
                 oInvoiceItem.SupplierID = mSupplierID
@@ -568,9 +575,11 @@ Public Class SupplierRebateInvoiceData
 
             oInvoice = Nothing
             oInvoice = New DBRebateInvoice
+            oInvoice.DBHelper = DBHelper
             oInvoice.InvoiceAmt = fAmount - fReduceAmount
             oInvoice.InvoiceUnits = CInt(lUnits - lReduceUnits)
             oAcctTran = New DBRebateAcctTran
+            oAcctTran.DBHelper = DBHelper
             oAcctTran.GetNonprintedAmt(mSupplierID, fNonPrintedAmt)
             ' End balance is the non-printed amount plus the begin balance plus this invoice's
             ' amount. For example, 10.00 + 100.00 + 5.00 = 115.00.

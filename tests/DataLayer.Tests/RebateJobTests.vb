@@ -42,4 +42,38 @@ Public Class RebateJobTests
         Assert.True(New FinancialManager().IsSupplierInUse(supplier.SupplierId))
     End Sub
 
+    <Fact>
+    Public Sub AnInvoiceBuiltFromTheMonthsRedeemedFormulaHoldsItsUnitsAndRebateAndItsCoverLetterTheInfantCounts()
+        Dim helper = mServer.NewHelper()
+        For Each sql As String In {
+            "INSERT INTO REBATEMFCTRPRODUCT (SUPPLIERID, PRODUCTID, BASEFOODCATEGORYID, UOMCD, PRODUCTDESC) VALUES (1, 7, 'IF', 'CN', 'Soy formula 12.9 oz')",
+            "INSERT INTO REBATEAGREEMENT (SUPPLIERID, AGREEMENTID, AGREEMENTTITLE, EFFECTIVEDT, EXPIRATIONDT) VALUES (1, 7, 'Formula 2026', '10/01/2026', '09/30/2027')",
+            "INSERT INTO REBATESCHEDULE (AGREEMENTID, SUPPLIERID, SCHEDULEID, ADJEFFECTIVEDT) VALUES (7, 1, 1, '10/01/2026')",
+            "INSERT INTO REBATEAGREEMENTITEM (SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, REBATEPERUNIT) VALUES (1, 7, 1, 7, 3.25)",
+            "INSERT INTO REBATEAGREEMENTITEMRX (SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, DISTRIBUTIONITEMID) VALUES (1, 7, 1, 7, 101)",
+            "INSERT INTO VENDOR (VENDORID, TRADENAME, PEERGROUP, PhysicalZipCode) VALUES ('V00001', 'Corner Market', 1, '99001')",
+            "INSERT INTO PEERGROUPFOODITEMHISTORY (PEERGROUP, DISTRIBUTIONITEMID, CHANGEDTTIME, AVERAGEPRICE, OVERRIDEPRICE) VALUES (1, 101, '10/01/2026', 14.5, 0)",
+            "INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, ISSUEDDATE, PARTICIPATIONDATE, COMPLIANCEBUY) VALUES (9001, '12/01/2026', '202612', 'N')",
+            "INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, DELIVERYSYSTEMTYPE, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (90001, 9001, '1000001', 'C', 'F', 58, '12/10/2026', 'V00001', 1)",
+            "INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, DELIVERYSYSTEMTYPE, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (90002, 9001, '1000002', 'C', 'F', 87, '12/11/2026', 'V00001', 1)",
+            "INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY) VALUES (90001, 101, 4)",
+            "INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY) VALUES (90002, 101, 6)"}
+            helper.ExecuteNonQuery(sql)
+        Next
+
+        Dim built As New SupplierRebateInvoiceData() With {.SupplierID = 1, .SelectedCCYYMM = "202612"}
+        built.BuildData("tester", False)
+        Dim counts As New DBRebateInvoice() With {.InvoiceID = built.InvoiceID, .NbrBreastfed = 4, .NbrNonBreastfed = 7, .ExpressMailRef = "EM123456US"}
+        counts.UpdateNumberBreastfed()
+        Dim report As New RptRebateInvoice() With {.InvoiceID = built.InvoiceID, .NumberBreastfed = 4, .NumberNonBreastfed = 7, .ExpressMailRef = "EM123456US"}
+        Dim table As String = ""
+        Dim invoice As DataTable = report.GetRebateInvoiceReportData(table).GetReportData().Tables(0)
+        Dim letter As DataRow = report.GetPrintCoverLetterReportData(table).GetReportData().Tables(0).Rows(0)
+
+        Assert.NotEqual(0, built.InvoiceID)
+        Assert.Equal(32.5D, invoice.Rows.Cast(Of DataRow)().Sum(Function(r) If(IsDBNull(r("CurRebateDollars")), 0D, CDec(r("CurRebateDollars")))))
+        Assert.Equal(4L, CLng(letter("NBR_BREASTFED")))
+        Assert.Equal("EM123456US", letter("REFERENCE"))
+    End Sub
+
 End Class

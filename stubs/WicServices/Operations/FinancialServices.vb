@@ -1,7 +1,8 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.FinancialServices: the operations of FinancialServices that no manager serves, written from their callers
 ' (038 FinancialManagement): printing a rebate invoice asks whether the supplier has an invoice for the period
-' (049 DBRebateInvoice).
+' (049 DBRebateInvoice), builds the invoice (049 SupplierRebateInvoiceData) with its breastfed counts, and gets the
+' invoice's and its cover letter's report data (049 RptRebateInvoice) in two calls joined by the invoice table's name.
 
 Imports WIC.FinancialManagement
 
@@ -25,6 +26,40 @@ Namespace Global.WicServicesStandIn.Operations
             month = previous.RedeemedMo
             year = previous.RedeemedYr
             Return previous.InvoiceID <> 0
+        End Function
+
+        ''' <summary>
+        ''' Builds the supplier's invoice of the period (yyyymm; an adjustment of the previous invoice when checked) from
+        ''' the redeemed food instruments and writes the counts and express mail reference on it; its id comes back
+        ''' (0 when nothing was redeemed).
+        ''' </summary>
+        Public Sub UpdateNumberBreastfed(ByVal supplierId As Integer, ByVal prevInvoiceId As Integer, ByVal nbrBreastfed As Integer, ByVal nbrNonBreastfed As Integer, ByVal expressMailReference As String, ByVal selectedAccountingPeriod As String, ByVal userId As String, ByVal isChecked As Boolean, ByRef InvoiceID As Long)
+            Dim data As New SupplierRebateInvoiceData()
+            data.SupplierID = supplierId
+            data.PreviousInvoiceID = prevInvoiceId
+            data.SelectedCCYYMM = selectedAccountingPeriod
+            data.BuildData(userId, isChecked)
+            InvoiceID = data.InvoiceID
+            Dim invoice As New DBRebateInvoice()
+            invoice.InvoiceID = data.InvoiceID
+            invoice.NbrBreastfed = nbrBreastfed
+            invoice.NbrNonBreastfed = nbrNonBreastfed
+            invoice.ExpressMailRef = expressMailReference
+            invoice.UpdateNumberBreastfed()
+        End Sub
+
+        ''' <summary>The invoice's report data; its table's name comes back for the cover letter's call.</summary>
+        Public Function GetRebateInvoiceReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal invoiceId As Integer, ByVal selectedMonthYear As String, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String, ByRef invoiceTableName As String) As WIC.Reporting.ReportData
+            Return Invoice(invoiceId, numberOfBreastfed, numberOfNonBeastfed, expressMailRef, reportHeading).GetRebateInvoiceReportData(invoiceTableName)
+        End Function
+
+        ''' <summary>The cover letter's report data from the invoice table of the previous call, which it drops.</summary>
+        Public Function GetPrintCoverLetterReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal invoiceId As Integer, ByVal selectedMonthYear As String, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String, ByRef invoiceTableName As String) As WIC.Reporting.ReportData
+            Return Invoice(invoiceId, numberOfBreastfed, numberOfNonBeastfed, expressMailRef, reportHeading).GetPrintCoverLetterReportData(invoiceTableName)
+        End Function
+
+        Private Shared Function Invoice(ByVal invoiceId As Integer, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String) As RptRebateInvoice
+            Return New RptRebateInvoice() With {.InvoiceID = invoiceId, .NumberBreastfed = numberOfBreastfed, .NumberNonBreastfed = numberOfNonBeastfed, .ExpressMailRef = expressMailRef, .ReportHeading = reportHeading}
         End Function
 
     End Class
