@@ -585,7 +585,17 @@ Namespace Infragistics.Win.UltraWinSchedule
         Public Property MonthScrollChange() As Integer
         Public Property YearScrollChange() As Integer
         Public Property ScrollChange() As Integer
+        ''' <summary>The combo's calendar data; its own one until another is given.</summary>
         Public Property CalendarInfo() As UltraCalendarInfo
+            Get
+                If mCalendarInfo Is Nothing Then mCalendarInfo = New UltraCalendarInfo()
+                Return mCalendarInfo
+            End Get
+            Set(ByVal value As UltraCalendarInfo)
+                mCalendarInfo = value
+            End Set
+        End Property
+        Private mCalendarInfo As UltraCalendarInfo
         Public Property CalendarLook() As UltraCalendarLook
         Public Property UseOsThemes() As DefaultableBoolean
         Public Property DisplayStyle() As EmbeddableElementDisplayStyle
