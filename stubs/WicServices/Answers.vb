@@ -41,6 +41,8 @@ Namespace Global.WicServicesStandIn
             If value Is Nothing OrElse TypeOf value Is String Then Return CStr(value)
             If XmlSerialized.Contains(If(Current, "")) Then Return WIC.Common.Utilities.FromObjectToXML(value)
             Dim xml As String = Nothing
+            ' A list of texts goes as the GenericListOfString the agents read it into.
+            If TypeOf value Is List(Of String) Then value = New WIC.Common.GenericListOfString(CType(value, List(Of String)))
             If TypeOf value Is DataTable Then
                 ' One table as its own XML with its schema, which names it the main table: a DataTable's ReadXml
                 ' (Mono's takes no table from a DataSet's XML) and a DataSet's both read it.
