@@ -13,4 +13,11 @@ Public Class ReferenceUtilityJobTests
         Assert.Equal("I-Not Breastfeeding", names.GetDesc("I14X"))
     End Sub
 
+    <Fact>
+    Public Sub TheEducationTopicsWindowListsTheShippedTopics()
+        ' As the education topics window loads them (U2): the manager compares each topic's contact codes as numbers.
+        Dim topics As WIC.Participant.EducationTopics = New WIC.Participant.ParticipantManager().GetEducationTopics()
+        Assert.Contains(topics.Cast(Of WIC.Participant.EducationTopic)(), Function(topic) topic.Description = "Breastfeeding basics")
+    End Sub
+
 End Class
