@@ -26,6 +26,7 @@ Namespace Global.WicServicesStandIn
             {"BreastfeedingServices", {GetType(WIC.Breastfeeding.BreastFeedingManager)}},
             {"CalendarServices", {GetType(WIC.Calendar.CalendarManager)}},
             {"CaseLoadServices", {GetType(WIC.CaseloadMgmt.CaseLoadManager)}},
+            {"DirectDistributionServices", {GetType(WIC.DirectDistribution.GroceryListManager), GetType(WIC.DirectDistribution.RedeemGroceryListManager)}},
             {"DataSyncServicesMIMETO", {GetType(Ralrivel.DataSynchronizationMIMETO.DataSynchronizationMIMETOManager)}},
             {"FinancialServices", {GetType(WIC.FinancialManagement.FinancialManager)}},
             {"FoodInstrumentService", {GetType(WIC.FoodInstruments.FoodInstrumentsManager)}},
@@ -197,7 +198,10 @@ Namespace Global.WicServicesStandIn
                     End If
                     If Not String.Equals(m.Name, If(c Is own, operation, managerName), StringComparison.OrdinalIgnoreCase) OrElse m.DeclaringType Is GetType(Object) Then Continue For
                     If ps.Count(Function(p) Not p.IsOptional) > count Then Continue For
-                    If best Is Nothing OrElse Math.Abs(ps.Length - count) < Math.Abs(best.GetParameters().Length - count) Then best = m
+                    ' Of two as close in count, the one whose parameters bear more of the names sent.
+                    Dim named As Func(Of ParameterInfo(), Integer) = Function(list) list.Count(Function(p) sent.Contains(p.Name, StringComparer.OrdinalIgnoreCase))
+                    If best Is Nothing OrElse Math.Abs(ps.Length - count) < Math.Abs(best.GetParameters().Length - count) OrElse
+                       (Math.Abs(ps.Length - count) = Math.Abs(best.GetParameters().Length - count) AndAlso named(ps) > named(best.GetParameters())) Then best = m
                 Next
                 ' A method that drops some of what the client sends, or answers nothing where the client reads an answer,
                 ' serves only when no later class takes it all.
@@ -232,6 +236,8 @@ Namespace Global.WicServicesStandIn
             Dim isText As Boolean = Not element.ChildNodes.OfType(Of XmlElement)().Any()
             ' The vendor windows send objects as FromObjectToXML writes them (XmlSerializer: its root declares the xsi
             ' namespace), as XML text; those are read back the same way.
+            ' A list the client sends as text of ids with commas (018's selected resources) is read as those ids.
+            If isText AndAlso type Is GetType(ArrayList) Then Return New ArrayList(element.InnerText.Split({","c}, StringSplitOptions.RemoveEmptyEntries))
             If isText AndAlso element.InnerText.Contains("xmlns:xsi=") Then Return Global.WIC.Common.Utilities.FromXMLToObject(element.InnerText, type)
             If isText AndAlso (GetType(BusinessObject).IsAssignableFrom(type) OrElse
                     GetType(BusinessObjectCollection).IsAssignableFrom(type) OrElse GetType(DataSet).IsAssignableFrom(type) OrElse

@@ -1,7 +1,7 @@
 Imports System.Data
 Imports WIC.ServiceAgents
 
-''' <summary>MasterCalendar's jobs (M1, M4) as its windows call the calendar service, on the web services stand-in.</summary>
+''' <summary>MasterCalendar's jobs (M1, M2, M4) as its windows call the calendar service, on the web services stand-in.</summary>
 Public Class MasterCalendarJobTests
     Implements IClassFixture(Of WebServicesStandIn)
 
@@ -24,6 +24,19 @@ Public Class MasterCalendarJobTests
         Call New Translator().fromXML(ServiceInstance.CalendarServices.GetBusinessDays("010", "011", mMonday, mMonday.AddDays(6)), CType(days, BusinessObjectCollection))
         Assert.Equal({mMonday, mMonday.AddDays(2)}, days.Cast(Of WIC.Calendar.BusinessDay)().Select(Function(d) d.BusinessDate.Date).OrderBy(Function(d) d))
         Assert.Contains("2 business days defined", answer)
+    End Sub
+
+    <Fact>
+    Public Sub ResourceSchedulesAreWrittenForAFreeResourceAndAConflictIsLoggedForABusyOne()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO APPOINTMENTRESOURCE (APPOINTMENTRESOURCEID, AGENCYID, NAME, RESOURCELEVEL, APPOINTMENTSVIEWABLE, NODELETE, ACTIVE, SortOrder) VALUES (7, '010', 'Peer Counselor', 'C', 'Y', 'N', 'Y', 7)")
+        Dim monday As Date = Today.AddDays(14 - CInt(Today.DayOfWeek) + 1)
+
+        Dim log As New WIC.Common.Log()
+        Call New Translator().fromXML(ServiceInstance.CalendarServices.DefineResourceSchedules("010", "011", monday, monday.AddDays(6), "1,2,3,4,5", "1", "0900", "1100", "1,7"), CType(log, BusinessObjectCollection))
+
+        Dim written = mServices.NewCentralHelper().ExecuteDataSet("SELECT STARTTIME, ENDTIME FROM RESOURCESCHEDULE WHERE APPOINTMENTRESOURCEID = 7").Tables(0).Rows.Cast(Of DataRow)()
+        Assert.Equal({"0900", "1100"}, {written.Single()("STARTTIME"), written.Single()("ENDTIME")})
+        Assert.Contains(monday.ToString("MM/dd/yyyy") & " - ", log.ToString())
     End Sub
 
     <Fact>

@@ -88,7 +88,7 @@ Public Class OutreachWomanOnlineJobTests
     End Sub
 
     <Fact>
-    Public Sub AWomanSavedOnlineComesBackWithHerIdAndInfantAndIsFoundByName()
+    Public Sub AWomanSavedOnlineComesBackWithHerIdAndInfantAndIsFoundByNameAndByHerInfantsBirthDate()
         Dim info As New NonWicWomanInfantInfo
         info.InstantiateMembers()
         info.Woman.LastName = "LOPEZ" : info.Woman.FirstName = "ANA" : info.Woman.MiddleInitial = ""
@@ -102,6 +102,8 @@ Public Class OutreachWomanOnlineJobTests
         Assert.NotEqual(0, saved.NonWicWomanId)
         Dim found = Instance.NonWicServicesAgent().GetNonWicWomen("ANA", "LOP", "", "", "", "", "", "").Cast(Of NonWicWomanInfantListItem)().Single()
         Assert.Equal({saved.NonWicWomanId.ToString(), "MIA"}, {found.NonWicWomanId.ToString(), found.InfantFirstName})
+        Dim byBirth = Instance.NonWicServicesAgent().GetNonWicWomen(Today.AddMonths(-1)).Cast(Of NonWicWomanInfantListItem)().Single()
+        Assert.Equal(saved.NonWicWomanId, byBirth.NonWicWomanId)
     End Sub
 
 End Class

@@ -546,9 +546,12 @@ EndOfWhile:
             Next
         Else
             For Each el In Element.ChildNodes
+                ' Read once per child, through its child element: each GetElementsByTagName list stays a listener of
+                ' the document, so calling it per pair made a long collection's reading grow with its square.
+                Dim propertyName As String = el.Item("PropertyName").InnerText
                 Dim j As Integer
                 For j = 0 To fv.Count - 1
-                    If fv(j).PropertyName = CType(el.GetElementsByTagName("PropertyName").Item(0), XmlElement).InnerText Then
+                    If fv(j).PropertyName = propertyName Then
                         Deserialize(el, fv(j))
                     End If
                 Next
