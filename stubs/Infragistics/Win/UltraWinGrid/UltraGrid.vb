@@ -324,7 +324,8 @@ Namespace Infragistics.Win.UltraWinGrid
                 End If
 
                 Dim h As Integer = If(bo IsNot Nothing AndAlso bo.DefaultRowHeight > 0, bo.DefaultRowHeight, lo.DefaultRowHeight)
-                If h > 0 Then RowTemplate.Height = h
+                ' A row is never lower than its text: a line that does not fit whole is not drawn under Mono.
+                If h > 0 Then RowTemplate.Height = Math.Max(h, Font.Height + 6)
 
                 ApplyStyle(lo, bo, "Cell", DefaultCellStyle)
                 ApplyStyle(lo, bo, "Row", RowsDefaultCellStyle)
