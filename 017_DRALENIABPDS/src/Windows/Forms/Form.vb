@@ -729,6 +729,12 @@ Public Class Form
     Public Overridable Overloads Function ShowDialog(ByVal owner As System.Windows.Forms.IWin32Window) As System.Windows.Forms.DialogResult
         Return MyBase.ShowDialog(owner)
     End Function
+    ' A dialog disposed while it is shown ends as a closed one (Cancel): under Mono a dialog only disposed leaves the
+    ' windows it disabled disabled.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso Modal AndAlso DialogResult = System.Windows.Forms.DialogResult.None Then DialogResult = System.Windows.Forms.DialogResult.Cancel
+        MyBase.Dispose(disposing)
+    End Sub
     Public Overridable Overloads Sub Show()
         MyBase.Show()
     End Sub
