@@ -7217,22 +7217,15 @@ CREATE TABLE V_INELIGIBILITYNOTICE (
     SERVICESITEID varchar(3) NULL
 );
 
--- V_MEMBER_ADDRESS_INFO (a view in the product; a table here): Mapping/MemberAddressInfoListItemMapping.vb
-CREATE TABLE V_MEMBER_ADDRESS_INFO (
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    HOUSEHOLDID varchar(8) NULL,
-    STATEWICID varchar(8) NULL,
-    FIRSTNAME varchar(20) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    LASTNAME varchar(25) NULL,
-    MEMBERNAME varchar(49) NULL,
-    MAILADDRESS varchar(50) NULL,
-    MAILCITY varchar(30) NULL,
-    MAILSTATE varchar(2) NULL,
-    MAILZIP varchar(9) NULL,
-    TELEPHONE varchar(10) NULL
-);
+-- V_MEMBER_ADDRESS_INFO: Mapping/MemberAddressInfoListItemMapping.vb (ParticipantManager.GetMemberAddress, the name and
+-- mailing address the missed-appointment letters and address labels print). In the product a view: each member with the
+-- household's mailing address and first telephone.
+CREATE VIEW V_MEMBER_ADDRESS_INFO AS
+SELECT m.AGENCYID, m.SERVICESITEID, m.HOUSEHOLDID, m.STATEWICID, m.FIRSTNAME, m.MIDDLEINITIAL, m.LASTNAME,
+       RTRIM(IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.MIDDLEINITIAL, '')) || ' ' || IFNULL(m.LASTNAME, '') AS MEMBERNAME,
+       h.MAILADDRESS, h.MAILCITY, h.MAILSTATE, h.MAILZIP, h.TELEPHONE1 AS TELEPHONE
+FROM MEMBER m
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID;
 
 -- V_MIDCERTIFICATION_ASSESSMENT_REPORT (a view in the product; a table here): Mapping/MidCertAssessmentReportListItemMapping.vb
 CREATE TABLE V_MIDCERTIFICATION_ASSESSMENT_REPORT (
