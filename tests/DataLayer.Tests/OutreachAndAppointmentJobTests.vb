@@ -77,6 +77,15 @@ Public Class MissedAppointmentJobTests
         Assert.Empty(missed())
     End Sub
 
+    ''' <summary>The missed-appointment letter (frmGenerateAppointmentNotice) prints each member's name and mailing address.</summary>
+    <Fact>
+    Public Sub TheMissedAppointmentLetterFindsEachMembersNameAndMailingAddress()
+        AddHousehold("10000002")
+        AddMember("20000002", "10000002", "Dana", Today.AddYears(-3), "C")
+        Dim found = Instance.ParticipantServicesAgent().GetMemberAddress("|20000002|".Split("|"c)).Cast(Of WIC.Participant.MemberAddressInfoListItem)().Single()
+        Assert.Equal({"Dana", "Lee", "5 Elm Street", "Capital City"}, {found.FirstName, found.LastName, found.MailAddress, found.MailCity})
+    End Sub
+
 End Class
 
 ''' <summary>N1 as NonWicWomanList runs it, online: the woman and her infant go through the web services stand-in.</summary>
