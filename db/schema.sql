@@ -4795,44 +4795,6 @@ CREATE TABLE V_FOODINSTRUMENTTYPE_FOODITEMS (
     WICSTATUS varchar(1) NULL
 );
 
--- V_FOODINSTRUMENT_DISPOSITION (a view in the product; a table here): Mapping/FIDispositionListItemMapping.vb
-CREATE TABLE V_FOODINSTRUMENT_DISPOSITION (
-    CheckNumber varchar(8) NULL,
-    FoodInstrumentType varchar(10) NULL,
-    ServiceSiteId varchar(3) NULL,
-    CheckStatus int NULL,
-    IssuedDate datetime NULL,
-    ParticipationDate varchar(6) NULL,
-    ExpirationDate datetime NULL,
-    FirstUseDate datetime NULL,
-    LastUseDate datetime NULL,
-    PaidDate datetime NULL,
-    PaidAmount decimal(18,2) NULL,
-    VoidDate datetime NULL,
-    VoidReason varchar(1) NULL,
-    ReportedStolenDate datetime NULL,
-    ReportedLostDate datetime NULL,
-    StateWicId varchar(8) NULL,
-    HouseholdId varchar(8) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    WicStatus varchar(1) NULL,
-    Priority varchar(1) NULL,
-    VendorId varchar(6) NULL,
-    StampNumber varchar(7) NULL,
-    PeerGroup decimal(18,2) NULL,
-    VendorName varchar(50) NULL,
-    AvgPrice decimal(18,2) NULL,
-    PercentOver varchar(2) NULL,
-    MaxPrice decimal(18,2) NULL,
-    IsRejected varchar(1) NULL,
-    Mailed varchar(1) NULL,
-    CREATEUSERID varchar(50) NULL,
-    PRINTEDFDTU datetime NULL,
-    STAFFIDVOIDSTOLEN varchar(50) NULL
-);
-
 -- V_FOODINSTRUMENT_FISCAL_REDEMPTIONS (a view in the product; a table here): Mapping/FoodInstrumentFiscalRedemptionMapping.vb
 CREATE TABLE V_FOODINSTRUMENT_FISCAL_REDEMPTIONS (
     FiscalYear int NULL,
@@ -11472,3 +11434,26 @@ LEFT JOIN SERVICESITE s ON s.AGENCYID = h.AGENCYID AND s.SERVICESITEID = h.SERVI
 CREATE TABLE VENDORGEOGRAPHICALAREAMODE (
     AREAMODE int NOT NULL
 );
+
+-- V_FOODINSTRUMENT_DISPOSITION: Mapping/FIDispositionListItemMapping.vb (FoodInstrumentsManager.GetFoodInstrumentDisposition,
+-- the Food Instrument Disposition look-up by benefit number, member, household or vendor). In the product a view: each
+-- food instrument (its serial number the benefit number) with its set's member, dates and site, the member's name and
+-- the vendor that redeemed it; CheckStatus as CheckStatusTypeEnum counts it: 0 redeemed, 1 voided, 2 expired, 3 stolen,
+-- 4 issued, 6 lost.
+CREATE VIEW V_FOODINSTRUMENT_DISPOSITION AS
+SELECT f.SERIALNO AS CheckNumber, f.FOODINSTRUMENTTYPE AS FoodInstrumentType, s.SERVICESITEID AS ServiceSiteId,
+       CASE WHEN f.VOIDEDDATE IS NOT NULL THEN 1 WHEN f.REPORTEDSTOLENDATE IS NOT NULL THEN 3
+            WHEN f.REPORTEDLOSTDATE IS NOT NULL THEN 6 WHEN f.PAIDDATE IS NOT NULL THEN 0
+            WHEN f.EXPIRATIONDATE < date('now', 'localtime') THEN 2 ELSE 4 END AS CheckStatus,
+       s.ISSUEDDATE AS IssuedDate, s.PARTICIPATIONDATE AS ParticipationDate, f.EXPIRATIONDATE AS ExpirationDate,
+       s.FIRSTUSEDATE AS FirstUseDate, s.LASTUSEDATE AS LastUseDate, f.PAIDDATE AS PaidDate, f.PAIDAMT AS PaidAmount,
+       f.VOIDEDDATE AS VoidDate, f.VOIDREASON AS VoidReason, f.REPORTEDSTOLENDATE AS ReportedStolenDate,
+       f.REPORTEDLOSTDATE AS ReportedLostDate, s.STATEWICID AS StateWicId, m.HOUSEHOLDID AS HouseholdId,
+       m.FIRSTNAME AS FirstName, m.LASTNAME AS LastName, m.MIDDLEINITIAL AS MiddleInitial, s.WICSTATUS AS WicStatus,
+       s.PRIORITY AS Priority, f.VENDORID AS VendorId, f.STAMPNUMBER AS StampNumber, f.PEERGROUP AS PeerGroup,
+       v.TRADENAME AS VendorName, NULL AS AvgPrice, NULL AS PercentOver, NULL AS MaxPrice, f.REJECTED AS IsRejected,
+       s.MAILED AS Mailed, f.CREATEUSERID AS CREATEUSERID, s.PRINTEDFDTU AS PRINTEDFDTU, f.STAFFIDVOIDSTOLEN AS STAFFIDVOIDSTOLEN
+FROM FOODINSTRUMENT f
+JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
+LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID
+LEFT JOIN VENDOR v ON v.VENDORID = f.VENDORID;

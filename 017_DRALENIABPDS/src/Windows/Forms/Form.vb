@@ -729,11 +729,15 @@ Public Class Form
     Public Overridable Overloads Function ShowDialog(ByVal owner As System.Windows.Forms.IWin32Window) As System.Windows.Forms.DialogResult
         Return MyBase.ShowDialog(owner)
     End Function
-    ' A dialog disposed while it is shown ends as a closed one (Cancel): under Mono a dialog only disposed leaves the
-    ' windows it disabled disabled.
+    ' A dialog disposed or hidden while it is shown ends as a closed one (Cancel): under Mono a dialog only disposed or
+    ' hidden leaves the windows it disabled disabled.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso Modal AndAlso DialogResult = System.Windows.Forms.DialogResult.None Then DialogResult = System.Windows.Forms.DialogResult.Cancel
         MyBase.Dispose(disposing)
+    End Sub
+    Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+        If Modal AndAlso Not Visible AndAlso DialogResult = System.Windows.Forms.DialogResult.None Then DialogResult = System.Windows.Forms.DialogResult.Cancel
+        MyBase.OnVisibleChanged(e)
     End Sub
     Public Overridable Overloads Sub Show()
         MyBase.Show()
