@@ -4,6 +4,11 @@ Imports System.Reflection
 
 
 Public Class DatasetExcelConversion
+
+    ' Only a COM object is released: an Excel that is no COM server (the stand-in) has nothing to release.
+    Private Shared Sub ReleaseComObject(ByVal o As Object)
+        If IsComObject(o) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(o)
+    End Sub
     Private mDS As DataSet
     Private mFileName As String
     Private mExcel As Excel.ApplicationClass
