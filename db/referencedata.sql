@@ -31,6 +31,12 @@ INSERT INTO MIMETO_Clinics (MimetoClinicId, AgencyID, ServiceSiteID, IsOnline, I
 INSERT INTO MIMETO_Clinics (MimetoClinicId, AgencyID, ServiceSiteID, IsOnline, IsActive, AllowForceCheckOut, DefaultToLocked, IsDownloadable) VALUES ('3F1C0000-0000-4000-8000-000000000011', '010', '011', 1, 1, 0, 0, 1);
 INSERT INTO MIMETO_ClinicDownloadSettings (MimetoClinicID, DownloadSettingsID) VALUES ('3F1C0000-0000-4000-8000-000000000000', 1);
 INSERT INTO MIMETO_ClinicDownloadSettings (MimetoClinicID, DownloadSettingsID) VALUES ('3F1C0000-0000-4000-8000-000000000011', 1);
+-- Two remote (MIMETO) machines that have registered with their network cards and wait for the state office's approval
+-- (065 Remote Machines; a machine registers from the local server program, which is not in this tree).
+INSERT INTO REMOTEMACHINE (MACHINEID, DESCRIPTION, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM, CONSIGNMENTBLOCKSIZE, CONSIGNMENTTHRESHOLD, FORCEDCHECKIN, Approved) VALUES ('CLINIC-LAPTOP1', 'Central Clinic laptop', 'SYSTEM', '2026-01-05 09:00:00', 'SYSTEM', '2026-01-05 09:00:00', 100, 10, 'N', 'N');
+INSERT INTO REMOTEMACHINE (MACHINEID, DESCRIPTION, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM, CONSIGNMENTBLOCKSIZE, CONSIGNMENTTHRESHOLD, FORCEDCHECKIN, Approved) VALUES ('CLINIC-LAPTOP2', 'Outreach laptop', 'SYSTEM', '2026-01-05 09:00:00', 'SYSTEM', '2026-01-05 09:00:00', 100, 10, 'N', 'N');
+INSERT INTO MIMETO_MachineRegistration (ClientComputerName, MACAddress, Approved, CreateDtTm, CreateUserID, ModifyDtTm, ModifyUserID) VALUES ('CLINIC-LAPTOP1', '00-16-3E-00-00-01', 'N', '2026-01-05 09:00:00', 'SYSTEM', '2026-01-05 09:00:00', 'SYSTEM');
+INSERT INTO MIMETO_MachineRegistration (ClientComputerName, MACAddress, Approved, CreateDtTm, CreateUserID, ModifyDtTm, ModifyUserID) VALUES ('CLINIC-LAPTOP2', '00-16-3E-00-00-02', 'N', '2026-01-05 09:00:00', 'SYSTEM', '2026-01-05 09:00:00', 'SYSTEM');
 
 -- The clinic works offline on its local server.
 INSERT INTO OfflineClinicFlag (AgencyID, ServiceSiteID, IsOffline) VALUES ('010', '011', '1');

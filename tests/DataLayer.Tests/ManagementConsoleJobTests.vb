@@ -77,4 +77,18 @@ Public Class ManagementConsoleJobTests
         Assert.True(agent.MIMETO_SkeletonsForSelectedClinicGetBySelectedClinicID(selected).IsSkeletonForASelectedClinic(selected, other))
     End Sub
 
+    <Fact>
+    Public Sub AVendorEmailSettingIsSavedAndReadBackAsTheConsoleListsIt()
+        ' As the console's E-mail Settings edit does (C6): the vendors' e-mail request, a new server, saved and listed again.
+        Dim request As WIC.Security.CommRequest = CType(Instance.SecurityServicesAgent.GetCommRequests("EMAIL", "VENDOR")(0), WIC.Security.CommRequest)
+        request.ServerName = "mail.state.example"
+        Dim sent As String = Nothing
+        Call New Translator().toXML(request, sent)
+
+        ServiceInstance.SecurityServices().SaveCommRequest(sent)
+
+        Dim saved As WIC.Security.CommRequest = CType(Instance.SecurityServicesAgent.GetCommRequests("EMAIL", "VENDOR")(0), WIC.Security.CommRequest)
+        Assert.Equal("mail.state.example", saved.ServerName)
+    End Sub
+
 End Class
