@@ -99,7 +99,7 @@ Partial Class ctlFoodPrescription
         Me.Controls.Add(Me.btnAdd)
         Me.Controls.Add(Me.btnEdit)
         Me.Name = "ctlFoodPrescription"
-        Me.Size = New System.Drawing.Size(480, 336)
+        Me.Size = New System.Drawing.Size(736, 336)
         Me.grpFoodPrescriptions.ResumeLayout(False)
         CType(Me.dgvPrescriptions, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

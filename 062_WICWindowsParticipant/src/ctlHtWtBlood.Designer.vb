@@ -134,7 +134,7 @@ Partial Class ctlHtWtBlood
         Me.Controls.Add(Me.btnAdd)
         Me.Controls.Add(Me.btnEdit)
         Me.Name = "ctlHtWtBlood"
-        Me.Size = New System.Drawing.Size(480, 336)
+        Me.Size = New System.Drawing.Size(736, 336)
         Me.tabHtWtBlood.ResumeLayout(False)
         Me.tpHeightWeight.ResumeLayout(False)
         Me.tpBlood.ResumeLayout(False)
