@@ -1643,3 +1643,76 @@ INSERT INTO INVENTORYCONSIGNED (INVENTORYID, INVENTORYLOCATIONID, QUANTITY) VALU
 -- F13 the participant's scanned documents (011 frmScannedDocumentInformation offers the document type "8", a receipt
 -- confirmation, for a scanned page; frmScannedDocuments shows a document's type by its description).
 INSERT INTO DOCUMENTIMAGETYPE (DOCUMENTIMAGETYPECD, DESCRIPTION, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM) VALUES ('8', 'Receipt Confirmation', 'setup', '2024-01-01', 'setup', '2024-01-01');
+
+-- The growth references of 027 CdcStatisticsCalculator (weight for age, stature and length for age, weight for stature
+-- and length, BMI for age with its percentiles; Sex 1 boys, 2 girls), which the certification's risk factors of a child read (F2: 055
+-- ParticipantManager.CheckWeightOfChild): a few rounded points of each (L, M median, S), not the full published tables;
+-- the calculator interpolates between them.
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (1, 0, 1.815, 3.53, 0.152);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (1, 12, -0.16, 10.3, 0.113);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (1, 24, -0.216, 12.7, 0.108);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (1, 36, -0.37, 14.3, 0.112);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (1, 48, -0.63, 16.3, 0.118);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (1, 60, -0.89, 18.4, 0.125);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (1, 120, -1.2, 31.4, 0.17);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (1, 240, -0.5, 70.6, 0.16);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (2, 0, 1.51, 3.4, 0.145);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (2, 12, -0.25, 9.5, 0.117);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (2, 24, -0.74, 12.1, 0.111);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (2, 36, -0.98, 13.9, 0.117);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (2, 48, -1.13, 15.9, 0.125);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (2, 60, -1.2, 18.0, 0.133);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (2, 120, -1.25, 32.3, 0.19);
+INSERT INTO WtAge (Sex, Agemos, L, M, S) VALUES (2, 240, -0.8, 58.2, 0.16);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (1, 24, 0.94, 86.5, 0.04);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (1, 36, 1.0, 95.3, 0.04);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (1, 48, 1.0, 102.5, 0.041);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (1, 60, 1.0, 109.2, 0.042);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (1, 120, 1.0, 138.4, 0.045);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (1, 240, 1.0, 176.8, 0.04);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (2, 24, 1.07, 85.4, 0.04);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (2, 36, 1.0, 94.2, 0.041);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (2, 48, 1.0, 101.6, 0.042);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (2, 60, 1.0, 108.4, 0.043);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (2, 120, 1.0, 138.6, 0.046);
+INSERT INTO HtAge (Sex, Agemos, L, M, S) VALUES (2, 240, 1.0, 163.3, 0.039);
+INSERT INTO LgthAge (Sex, Agemos, L, M, S) VALUES (1, 0, 1.27, 50.0, 0.052);
+INSERT INTO LgthAge (Sex, Agemos, L, M, S) VALUES (1, 12, 0.97, 76.2, 0.033);
+INSERT INTO LgthAge (Sex, Agemos, L, M, S) VALUES (1, 24, 0.79, 87.6, 0.037);
+INSERT INTO LgthAge (Sex, Agemos, L, M, S) VALUES (1, 36, 0.62, 96.5, 0.038);
+INSERT INTO LgthAge (Sex, Agemos, L, M, S) VALUES (2, 0, -0.37, 49.3, 0.05);
+INSERT INTO LgthAge (Sex, Agemos, L, M, S) VALUES (2, 12, 0.83, 74.4, 0.035);
+INSERT INTO LgthAge (Sex, Agemos, L, M, S) VALUES (2, 24, 1.07, 86.3, 0.037);
+INSERT INTO LgthAge (Sex, Agemos, L, M, S) VALUES (2, 36, 1.03, 95.3, 0.039);
+INSERT INTO WtHeight (Sex, HeightCm, L, M, S) VALUES (1, 77, -0.99, 10.2, 0.08);
+INSERT INTO WtHeight (Sex, HeightCm, L, M, S) VALUES (1, 90, -1.11, 13.0, 0.079);
+INSERT INTO WtHeight (Sex, HeightCm, L, M, S) VALUES (1, 100, -1.15, 15.7, 0.08);
+INSERT INTO WtHeight (Sex, HeightCm, L, M, S) VALUES (1, 110, -1.18, 18.7, 0.085);
+INSERT INTO WtHeight (Sex, HeightCm, L, M, S) VALUES (1, 121.5, -1.2, 23.0, 0.095);
+INSERT INTO WtHeight (Sex, HeightCm, L, M, S) VALUES (2, 77, -0.85, 9.9, 0.083);
+INSERT INTO WtHeight (Sex, HeightCm, L, M, S) VALUES (2, 90, -0.98, 12.8, 0.083);
+INSERT INTO WtHeight (Sex, HeightCm, L, M, S) VALUES (2, 100, -1.1, 15.5, 0.085);
+INSERT INTO WtHeight (Sex, HeightCm, L, M, S) VALUES (2, 110, -1.2, 18.5, 0.092);
+INSERT INTO WtHeight (Sex, HeightCm, L, M, S) VALUES (2, 121.5, -1.3, 23.1, 0.105);
+INSERT INTO WtLength (Sex, LengthCm, L, M, S) VALUES (1, 45, -0.94, 2.4, 0.12);
+INSERT INTO WtLength (Sex, LengthCm, L, M, S) VALUES (1, 60, -0.5, 5.9, 0.09);
+INSERT INTO WtLength (Sex, LengthCm, L, M, S) VALUES (1, 75, -0.78, 9.7, 0.082);
+INSERT INTO WtLength (Sex, LengthCm, L, M, S) VALUES (1, 90, -1.0, 13.0, 0.08);
+INSERT INTO WtLength (Sex, LengthCm, L, M, S) VALUES (1, 103.5, -1.1, 16.7, 0.08);
+INSERT INTO WtLength (Sex, LengthCm, L, M, S) VALUES (2, 45, -0.35, 2.5, 0.11);
+INSERT INTO WtLength (Sex, LengthCm, L, M, S) VALUES (2, 60, -0.6, 5.8, 0.09);
+INSERT INTO WtLength (Sex, LengthCm, L, M, S) VALUES (2, 75, -0.75, 9.5, 0.085);
+INSERT INTO WtLength (Sex, LengthCm, L, M, S) VALUES (2, 90, -0.95, 12.8, 0.083);
+INSERT INTO WtLength (Sex, LengthCm, L, M, S) VALUES (2, 103.5, -1.05, 16.6, 0.085);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (1, 24, -2.01, 16.6, 0.08, 14.55, 14.77, 15.12, 15.77, 16.6, 17.57, 18.18, 18.62, 19.34, 19.86);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (1, 36, -1.93, 16.0, 0.073, 14.17, 14.36, 14.68, 15.27, 16.0, 16.85, 17.36, 17.74, 18.34, 18.77);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (1, 48, -2.16, 15.6, 0.072, 13.85, 14.04, 14.34, 14.9, 15.6, 16.42, 16.92, 17.29, 17.89, 18.31);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (1, 60, -2.4, 15.4, 0.076, 13.62, 13.81, 14.11, 14.67, 15.4, 16.27, 16.8, 17.21, 17.87, 18.35);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (1, 120, -2.0, 16.6, 0.12, 13.78, 14.06, 14.52, 15.4, 16.6, 18.13, 19.15, 19.95, 21.34, 22.41);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (1, 240, -1.2, 23.0, 0.13, 18.56, 19.01, 19.76, 21.16, 23.0, 25.23, 26.64, 27.7, 29.45, 30.72);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (2, 24, -0.98, 16.4, 0.085, 14.14, 14.39, 14.79, 15.51, 16.4, 17.4, 17.98, 18.4, 19.06, 19.51);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (2, 36, -1.45, 15.7, 0.08, 13.7, 13.92, 14.27, 14.91, 15.7, 16.61, 17.15, 17.54, 18.17, 18.6);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (2, 48, -1.95, 15.4, 0.083, 13.44, 13.64, 13.98, 14.6, 15.4, 16.34, 16.92, 17.35, 18.05, 18.55);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (2, 60, -2.2, 15.2, 0.09, 13.16, 13.37, 13.71, 14.36, 15.2, 16.22, 16.87, 17.36, 18.18, 18.79);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (2, 120, -2.0, 16.9, 0.14, 13.68, 13.98, 14.5, 15.5, 16.9, 18.76, 20.06, 21.11, 23.01, 24.56);
+INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (2, 240, -1.4, 21.7, 0.15, 17.11, 17.56, 18.3, 19.74, 21.7, 24.2, 25.86, 27.15, 29.37, 31.07);
