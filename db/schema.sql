@@ -5499,6 +5499,31 @@ CREATE TABLE CHILDBFSTOPREASON (
     PRIMARY KEY (STATEWICID, STOPPEDBFREASON)
 );
 
+-- BFHISTORY, BFREASONSSTOPPEDHISTORY: each change of a child's breastfeeding and of the reasons it stopped, as the
+-- health information saves them (055 BreastFeedingHistory through uspInsertIntoBFHistory and
+-- uspInsertIntoBFReasonsStoppedHistory; F2).
+CREATE TABLE BFHISTORY (
+    STATEWICID varchar(8) NOT NULL,
+    CHANGEDDTTM datetime NOT NULL,
+    EVERBREASTFED varchar(1) NULL,
+    CURRENTLYBREASTFED varchar(1) NULL,
+    AMOUNTBREASTFEEDING varchar(1) NULL,
+    BFSTARTDATE datetime NULL,
+    BFQUITDATE datetime NULL,
+    SUPPFEEDSTARTDATE datetime NULL,
+    BFOVERYEARNOW varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    PRIMARY KEY (STATEWICID, CHANGEDDTTM)
+);
+
+CREATE TABLE BFREASONSSTOPPEDHISTORY (
+    STATEWICID varchar(8) NOT NULL,
+    CHANGEDDTTM datetime NOT NULL,
+    STOPPEDBFREASON varchar(1) NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    PRIMARY KEY (STATEWICID, CHANGEDDTTM, STOPPEDBFREASON)
+);
+
 -- CLINICPROGRAM: Mapping/Mappings.vb
 CREATE TABLE CLINICPROGRAM (
     CLINICPROGRAMID int NOT NULL,
