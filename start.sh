@@ -25,6 +25,8 @@ rm -f /dev/shm/wic-* 2>/dev/null || true
 export MONO_IOMAP=all
 # The workstation's regional settings are those of a US clinic: amounts in dollars ("$1,500.00").
 export LANG=en_US.UTF-8
+# The notices the programs merge are written to the folder of the Windows variable Temp (named so), this machine's.
+export Temp="${Temp:-${TMPDIR:-/tmp}}"
 cd bin
 # The programs print to the printing-system stand-in (stubs/Printer), which System.Drawing finds first.
 export LD_LIBRARY_PATH="$PWD/printer${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
