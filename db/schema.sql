@@ -7435,6 +7435,24 @@ CREATE TABLE V_PENDING_TERMINATION_NOTICES (
     MiddleInitial varchar(1) NULL
 );
 
+-- V_MEMBER_TERMINATION_NOTICES: the termination notice of a member's certification (055 ParticipantManager, the
+-- official notification of F11 searches it with PendingTerminationNoticeListItemMapping's columns): the
+-- certification's termination date and reason (dictionary TERMREASON), the member, the household and the agency.
+CREATE VIEW V_MEMBER_TERMINATION_NOTICES AS
+SELECT m.STATEWICID AS STATEWICID, c.CERTTERMDATE AS NOTICEPERIODSTARTDATE, c.CERTTERMDATE AS PendingTerminationDate,
+       d.DESCRIPTION AS PendingTerminationReason, m.SERVICESITEID AS ServiceSiteId, c.CERTIFICATIONID AS CertificationId,
+       m.PENDINGCERTIFICATIONID AS PendingCertificationID, m.AGENCYID AS AgencyId, a.NAME AS AgencyName,
+       a.ADDRESS AS AgencyAddress, a.ZIPCODE AS AgencyZip, a.TELEPHONE AS AgencyTelephone, a.CITY AS AgencyCity,
+       a.STATECD AS AgencyState, m.HOUSEHOLDID AS HOUSEHOLDID, h.MAILADDRESS AS HouseholdAddress,
+       h.MAILSTATE AS HouseholdState, h.MAILZIP AS HouseholdZip, h.MAILCITY AS HouseholdCity,
+       m.FIRSTNAME AS FirstName, m.LASTNAME AS LastName, m.MIDDLEINITIAL AS MiddleInitial
+FROM CERTCONTACT c
+JOIN MEMBER m ON m.STATEWICID = c.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'TERMREASON' AND d.EXTERNALID = c.CERTTERMREASON
+WHERE c.CERTTERMDATE IS NOT NULL;
+
 -- V_QUEUEDINELIGIBILITYNOTICE (a view in the product; a table here): Mapping/Mappings.2.vb
 CREATE TABLE V_QUEUEDINELIGIBILITYNOTICE (
     ADDRESS varchar(50) NULL,
