@@ -29,6 +29,7 @@ INSERT INTO V_ALLLOCATIONS (LocationID, ServiceSiteID, AgencyID, AgencyName, Cli
 INSERT INTO MIMETO_DownloadSettings (DownloadSettingsID, Description, CertHistNum, BenefitHistNum, DownloadAlertData, DownloadHouseholdHistoryData, DownloadTransferHistoryData, DownloadImagesSelectedClinic, DownloadImagesSkeletonClinic, Active) VALUES (1, 'Standard', 2, 3, 'Y', 'Y', 'Y', 1, 0, 'Y');
 INSERT INTO MIMETO_Clinics (MimetoClinicId, AgencyID, ServiceSiteID, IsOnline, IsActive, AllowForceCheckOut, DefaultToLocked, IsDownloadable) VALUES ('3F1C0000-0000-4000-8000-000000000000', '000', '000', 1, 1, 0, 0, 1);
 INSERT INTO MIMETO_Clinics (MimetoClinicId, AgencyID, ServiceSiteID, IsOnline, IsActive, AllowForceCheckOut, DefaultToLocked, IsDownloadable) VALUES ('3F1C0000-0000-4000-8000-000000000011', '010', '011', 1, 1, 0, 0, 1);
+INSERT INTO MIMETO_Clinics (MimetoClinicId, AgencyID, ServiceSiteID, IsOnline, IsActive, AllowForceCheckOut, DefaultToLocked, IsDownloadable) VALUES ('3F1C0000-0000-4000-8000-000000000012', '010', '012', 1, 1, 0, 0, 1);
 INSERT INTO MIMETO_ClinicDownloadSettings (MimetoClinicID, DownloadSettingsID) VALUES ('3F1C0000-0000-4000-8000-000000000000', 1);
 INSERT INTO MIMETO_ClinicDownloadSettings (MimetoClinicID, DownloadSettingsID) VALUES ('3F1C0000-0000-4000-8000-000000000011', 1);
 -- Two remote (MIMETO) machines that have registered with their network cards and wait for the state office's approval
@@ -37,6 +38,7 @@ INSERT INTO REMOTEMACHINE (MACHINEID, DESCRIPTION, CREATEUSERID, CREATEDTTM, MOD
 INSERT INTO REMOTEMACHINE (MACHINEID, DESCRIPTION, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM, CONSIGNMENTBLOCKSIZE, CONSIGNMENTTHRESHOLD, FORCEDCHECKIN, Approved) VALUES ('CLINIC-LAPTOP2', 'Outreach laptop', 'SYSTEM', '2026-01-05 09:00:00', 'SYSTEM', '2026-01-05 09:00:00', 100, 10, 'N', 'N');
 INSERT INTO MIMETO_MachineRegistration (ClientComputerName, MACAddress, Approved, CreateDtTm, CreateUserID, ModifyDtTm, ModifyUserID) VALUES ('CLINIC-LAPTOP1', '00-16-3E-00-00-01', 'N', '2026-01-05 09:00:00', 'SYSTEM', '2026-01-05 09:00:00', 'SYSTEM');
 INSERT INTO MIMETO_MachineRegistration (ClientComputerName, MACAddress, Approved, CreateDtTm, CreateUserID, ModifyDtTm, ModifyUserID) VALUES ('CLINIC-LAPTOP2', '00-16-3E-00-00-02', 'N', '2026-01-05 09:00:00', 'SYSTEM', '2026-01-05 09:00:00', 'SYSTEM');
+INSERT INTO MIMETO_ClinicDownloadSettings (MimetoClinicID, DownloadSettingsID) VALUES ('3F1C0000-0000-4000-8000-000000000012', 1);
 
 -- The clinic works offline on its local server.
 INSERT INTO OfflineClinicFlag (AgencyID, ServiceSiteID, IsOffline) VALUES ('010', '011', '1');
@@ -1126,6 +1128,28 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('TRAININGTYPE', '2', 'New Vendor Training', 2, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('TRAININGTYPE', '3', 'Interactive Training', 3, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('TRAININGTYPE', '4', 'Special Training', 4, 'Y', 'Y', 'N');
+-- VENDOR, Address, Contact and their cross references: three enrolled vendors of Capital City (the vendor list's search,
+-- the vendor folder), each with its physical address and its owner; the keys handed out next follow them (SEQNUMBERS).
+INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('101', 'Corner Grocery', '1001', '3', 2, 1, '001', '5550201', 'N', '2024-01-01', 'Y', 'Y', 'Y');
+INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('102', 'Main Street Market', '1002', '3', 1, 1, '001', '5550202', 'N', '2024-01-01', 'Y', 'Y', 'Y');
+INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('103', 'Capital Pharmacy', '1003', '3', 2, 2, '001', '5550203', 'N', '2024-01-01', 'Y', 'Y', 'Y');
+INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (1, '20 Main Street', 'Capital City', 'ZZ', '99002', '0001', '001');
+INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (2, '45 Main Street', 'Capital City', 'ZZ', '99002', '0001', '001');
+INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (3, '3 State Street', 'Capital City', 'ZZ', '99001', '0001', '001');
+INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (1, 'VENDOR', '101', 1, 'Phys', 'Y');
+INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (2, 'VENDOR', '102', 2, 'Phys', 'Y');
+INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (3, 'VENDOR', '103', 3, 'Phys', 'Y');
+INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (1, 'Carl', 'Corner', '5550211');
+INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (2, 'Mary', 'Main', '5550212');
+INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (3, 'Paul', 'Pharma', '5550213');
+INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active, PercentageOfType, DateAssociated) VALUES (1, 'VENDOR', 101, 1, 'Owner', 'Y', 100, '2024-01-01');
+INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active, PercentageOfType, DateAssociated) VALUES (2, 'VENDOR', 102, 2, 'Owner', 'Y', 100, '2024-01-01');
+INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active, PercentageOfType, DateAssociated) VALUES (3, 'VENDOR', 103, 3, 'Owner', 'Y', 100, '2024-01-01');
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Address', 3);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('AddressCrossRef', 3);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Contact', 3);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ContactCrossRef', 3);
+
 -- VENDORGEOGRAPHICALAREAMODE: vendors are placed in areas by ZIP code and county (0), not by custom areas (1).
 INSERT INTO VENDORGEOGRAPHICALAREAMODE (AREAMODE) VALUES (0);
 
@@ -1229,8 +1253,8 @@ INSERT INTO STATEINVOICEPROFILE (STATECD, SIGNATURENAME, SIGNATURETITLE, CONTACT
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Fund', 2);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('REBATESUPPLIER', 1);
 -- The last location id handed out (GetNextValue 'Location'): an agency saved in its settings window gets its own
--- agency-level location after the two above.
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Location', 2);
+-- agency-level location after the three above.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Location', 3);
 -- PROCESSCONTROL: the one row of the process control dates (022 SystemManager.GetProcessControlInformation; the fund,
 -- report and month-end windows, 041 RollDates) from the database's making: the month now is the current month end, the
 -- quarters, halves and years are calendar ones and federal (and state) ones beginning in October; FMYR is that fiscal year.

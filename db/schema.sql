@@ -1744,9 +1744,10 @@ CREATE TABLE ELIGIBLEESTIMATE (
     PRIMARY KEY (AGENCYID, SERVICESITEID, COUNTYCD, ESTIMATEDATE)
 );
 
--- FISCALYEAR: Mapping/FISCALYEARItemMapping.vb, 049_WICFinancialManagement/src/Mapping/FiscalYearMapping.vb
+-- FISCALYEAR: Mapping/FISCALYEARItemMapping.vb, 049_WICFinancialManagement/src/Mapping/FiscalYearMapping.vb; FUNDID: 023's Fiscal report joins its tables on FISCALYEAR.FUNDID
 CREATE TABLE FISCALYEAR (
     FISCALYEARID varchar(4) NOT NULL,
+    FUNDID int NULL,
     READYTOSEND varchar(1) NULL,
     SENTDATE datetime NULL,
     CREATEUSERID varchar(20) NULL,
