@@ -1,12 +1,12 @@
 Imports WIC.Inventory
 Imports WIC.ServiceAgents
 
-''' <summary>A breast pump product (Medela Pump In Style Double, tracked) with its inventory, and the clinic (location 2) as an inventory location.</summary>
+''' <summary>A breast pump product (Medela Pump In Style Double, tracked) with its inventory, and the clinic's (location 2) shipped inventory location.</summary>
 Public MustInherit Class BreastfeedingInventoryJobTestBase
     Inherits ClinicJobTestBase
 
     Protected Const ClinicLocationId As Integer = 2
-    Protected Const ClinicInventoryLocationId As Integer = 7
+    Protected Const ClinicInventoryLocationId As Integer = 2
 
     Protected Sub New(server As StandInServer)
         MyBase.New(server)
@@ -14,7 +14,6 @@ Public MustInherit Class BreastfeedingInventoryJobTestBase
         Exec("INSERT INTO MANUFACTURERBRAND (MANUFACTURERBRANDID, MANUFACTURERID, DESCRIPTION) VALUES (1, 1, 'Pump In Style')")
         Exec("INSERT INTO MANUFACTURERBRANDTYPE (MANUFACTURERBRANDTYPEID, MANUFACTURERBRANDID, DESCRIPTION) VALUES (1, 1, 'Double')")
         Exec("INSERT INTO PRODUCT (PRODUCTID, MANUFACTURERID, MANUFACTURERBRANDID, MANUFACTURERBRANDTYPEID, CLASS, SUBCLASS, SUBCLASSUSE, SUBCLASSTYPE, STATUS) VALUES (10, 1, 1, 1, 'B', 'P', 'M', 'E', 'A')")
-        Exec("INSERT INTO INVENTORYLOCATION (INVENTORYLOCATIONID, LOCATIONID, NAME, LOCATIONISCLINIC) VALUES ({0}, {1}, 'Central Clinic', 'Y')", ClinicInventoryLocationId, ClinicLocationId)
     End Sub
 
     ''' <summary>frmInventory / frmInventoryItem: a tracked inventory of product 10 with one item per serial number (SaveInventory).</summary>
@@ -149,7 +148,7 @@ Public Class BreastfeedingEquipmentInventoryJobTests
 
         ' frmManageConsignedBreastpumps: the clinic picked from its list, its pumps, one retired.
         Assert.Contains(ClinicLocationId, manager.GetInventoryLocationClinicItems().Cast(Of InventoryLocationClinicItem)().Select(Function(l) l.LocationId))
-        Dim atClinic = manager.GetConsignedBreastpumpItems(ClinicLocationId).Cast(Of ConsignedBreastpumpItem)().OrderBy(Function(p) p.SerialNumber).ToList()
+        Dim atClinic = manager.GetConsignedBreastpumpItems(ClinicLocationId).Cast(Of ConsignedBreastpumpItem)().Where(Function(p) p.InventoryId = inventoryId).OrderBy(Function(p) p.SerialNumber).ToList()
         Assert.Equal({"SN900", "SN901"}, atClinic.Select(Function(p) p.SerialNumber))
         Assert.All(atClinic, Sub(p) Assert.Equal("C", p.Status))
         Dim retire As New InventoryItem
