@@ -3,7 +3,8 @@
 ' caller (007 frmEBTManagementUtil, Y4): the EBT connection settings (052 QUALATIAConnectionInfo over EBTCONNECTIONINFO
 ' and COMMREQUEST), the next number of an EBT batch file (052 QUALATIABatchFileSequenceNumber over
 ' EBTBATCHTRANSACTIONLOG), and the EBT processor's data files and logs, which this machine cannot reach: those
-' operations answer that the processor is not available.
+' operations answer that the processor is not available. The conflict check of the scheduling windows (039 J1-J3)
+' reads its answer as the Translator's XML even when no conflicting process runs.
 
 Imports Ralrivel.PrineTix
 
@@ -12,6 +13,13 @@ Namespace Global.WicServicesStandIn.Operations
     Public Class BatchProcessService
 
         Private Const ProcessorUnavailable As String = "The EBT processor is not available: its files cannot be read."
+
+        ''' <summary>The processes running that conflict with the one given (041 BatchProcessManager), as XML text.</summary>
+        Public Function IsAnyConflictFound(ByVal ProcessId As String) As String
+            Dim xml As String = Nothing
+            Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(CObj(New WIC.BatchProcess.BatchProcessManager().IsAnyConflictFound(ProcessId)), xml)
+            Return xml
+        End Function
 
         Public Function GetEBTConnectionInfo() As DataSet
             Dim info As New QUALATIAConnectionInfo(New dsQUALATIAConnectionInfo())
