@@ -2,7 +2,8 @@
 ' Operations.FinancialServices: the operations of FinancialServices that no manager serves, written from their callers
 ' (038 FinancialManagement): printing a rebate invoice asks whether the supplier has an invoice for the period
 ' (049 DBRebateInvoice), builds the invoice (049 SupplierRebateInvoiceData) with its breastfed counts, and gets the
-' invoice's and its cover letter's report data (049 RptRebateInvoice) in two calls joined by the invoice table's name.
+' invoice's and its cover letter's report data (049 RptRebateInvoice) in two calls joined by the invoice table's name;
+' the FNS-798 workbook's queries (049 FinancialManager.GetDataset) as text; the supplier rebate report (049 SupplierRebate).
 
 Imports WIC.FinancialManagement
 
@@ -56,6 +57,19 @@ Namespace Global.WicServicesStandIn.Operations
         ''' <summary>The cover letter's report data from the invoice table of the previous call, which it drops.</summary>
         Public Function GetPrintCoverLetterReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal invoiceId As Integer, ByVal selectedMonthYear As String, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String, ByRef invoiceTableName As String) As WIC.Reporting.ReportData
             Return Invoice(invoiceId, numberOfBreastfed, numberOfNonBeastfed, expressMailRef, reportHeading).GetPrintCoverLetterReportData(invoiceTableName)
+        End Function
+
+        ''' <summary>
+        ''' The rows of a statement's query (038 ExcelFNS798) as the Translator's text of the report data, which the
+        ''' workbook reads from the Object its proxy answers.
+        ''' </summary>
+        Public Function GetDataset(ByVal SQLText As String) As String
+            Return Answers.ToText(New FinancialManager().GetDataset(SQLText))
+        End Function
+
+        ''' <summary>The supplier rebate report of the month (yyyymm) for the supplier (049 SupplierRebate).</summary>
+        Public Function GetSupplierRebateReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal selectedSupplierId As Integer, ByVal reportHeading As String, ByVal includeChecks As Boolean, ByVal includeEbt As Boolean) As WIC.Reporting.ReportData
+            Return New SupplierRebate() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .SupplierID = selectedSupplierId, .ReportHeading = reportHeading}.GetReportData(includeChecks, includeEbt)
         End Function
 
         Private Shared Function Invoice(ByVal invoiceId As Integer, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String) As RptRebateInvoice
