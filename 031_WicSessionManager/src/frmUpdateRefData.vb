@@ -128,6 +128,11 @@ Public Class frmUpdateRefData
     ''' example, count 3 of total 12 draws "25%" near the middle of the bar.
     ''' </summary>
     Private Sub mLocalRefData_LocalUpdateApplied(ByVal count As Integer, ByVal total As Integer) Handles mLocalRefData.LocalUpdateApplied
+        ' The update raises its events on mProcessor: the window's controls are changed on the window's own thread.
+        If InvokeRequired Then
+            Invoke(New Action(Of Integer, Integer)(AddressOf mLocalRefData_LocalUpdateApplied), count, total)
+            Return
+        End If
         pbProgress.Minimum = 1
         pbProgress.Maximum = total
         pbProgress.Value = count
@@ -136,6 +141,10 @@ Public Class frmUpdateRefData
     End Sub
 
     Private Sub mLocalRefData_StatusChanged(ByVal msg As String, ByVal s As LocalReferenceData.Status) Handles mLocalRefData.StatusChanged
+        If InvokeRequired Then
+            Invoke(New Action(Of String, LocalReferenceData.Status)(AddressOf mLocalRefData_StatusChanged), msg, s)
+            Return
+        End If
         Select Case s
             Case LocalReferenceData.Status.DownloadingFiles
                 SwitchActiveLabel(Nothing, lblSessionSettings)
