@@ -22,6 +22,13 @@ Public Class StandInServer
         mProcess = Process.Start(info)
         Dim firstLine As String = mProcess.StandardOutput.ReadLine()
         Port = Integer.Parse(System.Text.RegularExpressions.Regex.Match(firstLine, "127\.0\.0\.1,(\d+)").Groups(1).Value)
+        ' The server logs every failed statement: its output is read to the end, so that a full pipe never stops it.
+        For Each output In {mProcess.StandardOutput, mProcess.StandardError}
+            Dim reader As StreamReader = output
+            Dim pump As New Threading.Thread(Sub() reader.ReadToEnd())
+            pump.IsBackground = True
+            pump.Start()
+        Next
         ' The first connection makes the database from db/schema.sql; it is waited for here, not inside a test.
         Using warmUp As New System.Data.SqlClient.SqlConnection("Data Source=127.0.0.1," & Port & ";Initial Catalog=WIC;User ID=wic;Password=wic;Connect Timeout=180")
             warmUp.Open()
@@ -63,6 +70,9 @@ Public Class StandInServer
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not mProcess.HasExited Then mProcess.Kill()
         mProcess.WaitForExit(5000)
+        ' The pooled connections to the stopped server are dead; a later class's server may get the same port from the
+        ' system and must not be handed one of them.
+        System.Data.SqlClient.SqlConnection.ClearAllPools()
         If Directory.Exists(mDataFolder) Then Directory.Delete(mDataFolder, True)
     End Sub
 

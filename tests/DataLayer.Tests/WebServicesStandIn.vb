@@ -23,6 +23,10 @@ Public Class WebServicesStandIn
         info.RedirectStandardOutput = True
         mProcess = Process.Start(info)
         Url = System.Text.RegularExpressions.Regex.Match(mProcess.StandardOutput.ReadLine(), "http://\S+/").Value
+        ' Its log is read to the end, so that a full pipe never stops it.
+        Dim pump As New Threading.Thread(Sub() mProcess.StandardOutput.ReadToEnd())
+        pump.IsBackground = True
+        pump.Start()
         ' The central database is made from db/schema.sql on its first use; that is waited for here, not inside a test.
         Using warmUp As New System.Data.SqlClient.SqlConnection("Data Source=127.0.0.1," & Sql.Port & ";Initial Catalog=WICCentral;User ID=wic;Password=wic;Connect Timeout=180")
             warmUp.Open()
