@@ -97,6 +97,25 @@ Public Class CertifyJobTests
         Assert.Equal({"331"}, Codes(woman.Certification.CertificationId))
     End Sub
 
+    ''' <summary>
+    ''' The guided script saves a child's risk factors as it opens (SaveRiskFactors): her latest measurement is read
+    ''' against the growth references and her mother is looked up (uspGetMotherOfChild).
+    ''' </summary>
+    <Fact>
+    Public Sub AMeasuredChildsRiskFactorsAreSavedAgainstTheGrowthReferences()
+        AddHousehold("10000011")
+        AddMember("20000011", "10000011", "Cody", Today.AddMonths(-34), "C")
+        Dim child = StartCertification("20000011", "C")
+        Exec("INSERT INTO ANTHROPCONTACT (STATEWICID, MEASUREMENTDATE, CERTSTARTDATE, LENGTHINCHES, LENGTHEIGHTHS, RECUMBENT, WEIGHTPOUNDS, WEIGHTOUNCES, WICSTATUS, DONOTPLOT, CREATEUSERID, CREATEDTTM) VALUES ('20000011', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', 35, 0, 'N', 28, 4, 'C', 'N', 'setup', '{0:yyyy-MM-dd}')", Today)
+        child = Instance.ParticipantServicesAgent().GetParticipant("20000011")
+        child.Member.InvokedByCGS = True
+
+        Dim saved = Instance.ParticipantServicesAgent().SaveRiskFactors(child)
+
+        Assert.Equal("20000011", saved.StateWicId)
+        Assert.Equal(1, saved.AnthropContacts.Count)
+    End Sub
+
 End Class
 
 ''' <summary>
