@@ -62,6 +62,8 @@ Public Class WebServicesStandIn
         user.Password = New DRALENIA.BPDS.Security.CryptographicProvider().Encrypt(password, key, vector)
         Threading.Thread.CurrentPrincipal = WIC.Security.StaffMemberFactory.Create(user)
         WIC.ServiceAgents.ServiceInstance.ResetSecurityCredentials()
+        ' A security agent made by a login of another test class keeps that class's own client and address: it goes.
+        WIC.ServiceAgents.Instance.ClearSecurityServiceAgent()
         ' The clients are made once a process; one made for another test class's stand-in is pointed at this one.
         For Each client As System.Web.Services.Protocols.SoapHttpClientProtocol In New System.Web.Services.Protocols.SoapHttpClientProtocol() {
                 WIC.ServiceAgents.ServiceInstance.VendorServices(), WIC.ServiceAgents.ServiceInstance.SecurityServices(), WIC.ServiceAgents.ServiceInstance.SystemServices()}
