@@ -8607,6 +8607,24 @@ CREATE TABLE MONITORINGAREA (
     PRIMARY KEY (MONITORINGVISITID, DESCRIPTIONCODE)
 );
 
+-- MONITORINGVISITSCHEDULE: a vendor's monitoring visit planned for a date and a monitor (059 dsMonitoringVisit;
+-- VendorList's Manage Monitoring Visits, through uspVendorSaveScheduledMonitoringVisits and
+-- uspVendorGetScheduledMonitoringVisit).
+CREATE TABLE MONITORINGVISITSCHEDULE (
+    SCHEDULEID int IDENTITY(1,1) NOT NULL,
+    PARENTID int NULL,
+    VENDORID varchar(6) NULL,
+    MONITORRESOURCEID int NULL,
+    DATESCHEDULED datetime NULL,
+    EVENTTYPEID int NULL,
+    OCCURENCEDATE datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (SCHEDULEID)
+);
+
 -- MONITORINGVISIT: Mapping/MonitoringVisitMapping.vb
 CREATE TABLE MONITORINGVISIT (
     MONITORINGVISITID int NOT NULL,

@@ -53,4 +53,28 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(2L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EVENT WHERE VENDORID IN ('331', '332') AND TYPE = 40")))
     End Sub
 
+    ''' <summary>
+    ''' V7: a monitoring visit planned for one of two vendors (frmScheduleMonitoringVisit, a monitor the service lists) is
+    ''' shown as that vendor's next visit with its monitor in Manage Monitoring Visits; the other has none.
+    ''' </summary>
+    <Fact>
+    Public Sub AMonitoringVisitIsPlannedForTheVendorChosen()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('341', 'Birch Market', '3')")
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('342', 'Cedar Market', '3')")
+        Dim agent = Instance.VendorServicesAgent()
+        Dim monitor As DataRow = agent.GetVendorMonitoringResources().Tables("MonitorResource").Rows(0)
+        Dim visit As New dsMonitoringVisit
+        visit.MONITORINGVISITSCHEDULE.AddMONITORINGVISITSCHEDULERow(-1, 0, "341", CDbl(monitor("MonitorResourceId")), Date.Today.AddDays(7), 55, Now)
+
+        Dim saved = agent.SaveScheduledMonitoringVisits(visit, "clinic1")
+        Dim vendors = agent.GetVendorsForMonitoring().Vendors
+
+        Dim planned = vendors.Single(Function(v) v.VENDORID = "341")
+        Assert.Equal(saved.MONITORINGVISITSCHEDULE(0).SCHEDULEID, planned.SCHEDULEID)
+        Assert.Equal(Date.Today.AddDays(7), planned.NextVisit)
+        Assert.Equal(CStr(monitor("ResourceName")), planned.NextMonitor)
+        Assert.True(vendors.Single(Function(v) v.VENDORID = "342").IsNextVisitNull())
+    End Sub
+
 End Class
