@@ -61,8 +61,8 @@ Public Class GuiUtils
                 ' starting width. In Fill mode the actual width comes from the fill weight,
                 ' with this as the floor.
                 If Width < 2 Then Width = 2
-                .Width = Width
                 .MinimumWidth = Width
+                .Width = Width
                 .Visible = Visible
                 If InputLen > 0 Then .MaxInputLength = InputLen
                 .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill

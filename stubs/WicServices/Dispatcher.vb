@@ -114,12 +114,15 @@ Namespace Global.WicServicesStandIn
 
             Dim instance As Object = If(method.IsStatic, Nothing, Activator.CreateInstance(method.ReflectedType))
             Dim result As Object = method.Invoke(instance, values)
+            ' An enumeration answer goes as the text of its number (the geographic area mode), as its callers read it.
+            If TypeOf result Is [Enum] Then result = Convert.ToInt32(result).ToString()
 
-            ' The answer: <OpResponse><OpResult/> and the ByRef parameters, in the proxy's namespace and names.
+            ' The answer: <OpResponse><OpResult/> and the ByRef parameters, in the proxy's namespace and names (the
+            ' request's namespace where another client, such as 053's, sent the call in its own).
             Dim ns As String = request.NamespaceURI
             If proxy IsNot Nothing Then
                 Dim soap = proxy.GetCustomAttribute(Of SoapDocumentMethodAttribute)()
-                If soap IsNot Nothing AndAlso Not String.IsNullOrEmpty(soap.ResponseNamespace) Then ns = soap.ResponseNamespace
+                If soap IsNot Nothing AndAlso Not String.IsNullOrEmpty(soap.ResponseNamespace) AndAlso soap.RequestNamespace = ns Then ns = soap.ResponseNamespace
             End If
             Dim text As New Text.StringBuilder()
             Using writer As XmlWriter = XmlWriter.Create(text, New XmlWriterSettings With {.OmitXmlDeclaration = True, .ConformanceLevel = ConformanceLevel.Fragment})
@@ -127,10 +130,12 @@ Namespace Global.WicServicesStandIn
                 If method.ReturnType IsNot GetType(Void) Then
                     Dim wire As Type = If(proxy Is Nothing, method.ReturnType, proxy.ReturnType)
                     ' A manager's plain text answer goes as the server's XML answer of it, which the clients read
-                    ' with Translator.fromXML (an answer that is XML already, or empty, goes as it is).
+                    ' with Translator.fromXML (an answer that is XML already, or empty, or one its callers read as plain
+                    ' text, goes as it is).
                     If TypeOf result Is String AndAlso CStr(result) <> "" AndAlso Not CStr(result).TrimStart().StartsWith("<") AndAlso
                        Not GetType(System.Web.Services.WebService).IsAssignableFrom(method.ReflectedType) AndAlso
-                       Not Answers.XmlSerialized.Contains(service & "." & operation) Then
+                       Not Answers.XmlSerialized.Contains(service & "." & operation) AndAlso
+                       Not Answers.PlainText.Contains(service & "." & operation) Then
                         Dim xml As String = Nothing
                         Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(CObj(result), xml)
                         result = xml

@@ -63,6 +63,7 @@ Public Class VendorListOnlineJobTests
         central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('341', 'Birch Market', '3')")
         central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('342', 'Cedar Market', '3')")
         Dim agent = Instance.VendorServicesAgent()
+        Assert.Equal(WIC.Common.Utilities.VendorGeographicAreaMode.ZipCounty, agent.GetVendorGeographicAreaMode())
         Dim monitor As DataRow = agent.GetVendorMonitoringResources().Tables("MonitorResource").Rows(0)
         Dim visit As New dsMonitoringVisit
         visit.MONITORINGVISITSCHEDULE.AddMONITORINGVISITSCHEDULERow(-1, 0, "341", CDbl(monitor("MonitorResourceId")), Date.Today.AddDays(7), 55, Now)
@@ -75,6 +76,12 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(Date.Today.AddDays(7), planned.NextVisit)
         Assert.Equal(CStr(monitor("ResourceName")), planned.NextMonitor)
         Assert.True(vendors.Single(Function(v) v.VENDORID = "342").IsNextVisitNull())
+    End Sub
+
+    ''' <summary>V3: the online price survey's page (Price Survey, through 053's client) is the URL the window adds to.</summary>
+    <Fact>
+    Public Sub ThePriceSurveyPageIsAPlainUrl()
+        Assert.Equal("http://localhost/VendorPriceSurvey/", WIC.LocalCache.ServiceInstance.VendorServices().GetCommRequestURL("VPS"))
     End Sub
 
 End Class
