@@ -9675,12 +9675,10 @@ CREATE TABLE VQSRESPONSE (
     PRIMARY KEY (VQSRESPONSEID)
 );
 
--- V_ACTIONDATES (a view in the product; a table here): Mapping/ActionDateListMapping.vb
-CREATE TABLE V_ACTIONDATES (
-    EVENTFOLLOWUPID int NOT NULL,
-    DAYS int NULL,
-    PRIMARY KEY (EVENTFOLLOWUPID)
-);
+-- V_ACTIONDATES: Mapping/ActionDateListMapping.vb; the action dates saved (040 Manage Action Dates lists them, so that
+-- a changed one is saved over its row).
+CREATE VIEW V_ACTIONDATES AS
+SELECT EVENTFOLLOWUPID, DAYS FROM ACTIONDATES;
 
 -- V_AUTHORIZED_VENDORS (a view in the product; a table here): Mapping/AuthorizedVendorListItemMapping.vb
 CREATE TABLE V_AUTHORIZED_VENDORS (

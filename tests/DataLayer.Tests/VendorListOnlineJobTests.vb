@@ -84,4 +84,28 @@ Public Class VendorListOnlineJobTests
         Assert.Equal("http://localhost/VendorPriceSurvey/", WIC.LocalCache.ServiceInstance.VendorServices().GetCommRequestURL("VPS"))
     End Sub
 
+    ''' <summary>V11: action dates saved from Manage Action Dates are read back, and a changed one is saved over its row.</summary>
+    <Fact>
+    Public Sub AChangedActionDateIsSavedOverItsRow()
+        Dim central = mServices.NewCentralHelper()
+        Dim translator As New Translator()
+        Dim dates As New ActionDates
+        dates.Add(New ActionDate With {.EventFollowupId = 75, .Days = 5})
+        dates.Add(New ActionDate With {.EventFollowupId = 24, .Days = 7})
+        Dim xml As String = Nothing
+        translator.toXML(dates, xml)
+        ServiceInstance.VendorServices().SaveActionDates(xml)
+
+        Dim saved As New ActionDates
+        translator.fromXML(ServiceInstance.VendorServices().GetActionDates(), saved)
+        Dim changed As New ActionDates
+        changed.Add(saved.Cast(Of ActionDate)().Single(Function(d) d.EventFollowupId = 75))
+        changed(0).Days = 12
+        translator.toXML(changed, xml)
+        ServiceInstance.VendorServices().SaveActionDates(xml)
+
+        Assert.Equal(12L, CLng(central.ExecuteScalar("SELECT DAYS FROM ACTIONDATES WHERE EVENTFOLLOWUPID = 75")))
+        Assert.Equal(2L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM ACTIONDATES")))
+    End Sub
+
 End Class
