@@ -37,4 +37,17 @@ Public Class VendorFolderJobTests
         Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VENDOR WHERE TRADENAME IS NULL")))
     End Sub
 
+    ''' <summary>VF4: the Redemption tab's history of a vendor holds its months' redemptions of the fiscal year asked for.</summary>
+    <Fact>
+    Public Sub AVendorsRedemptionHistoryIsListed()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO REDEMPTIONHISTORY (VENDORID, MONTHOFREDEMPTION, NUMFIREDEEMED, AMOUNTOFFIREDEEMED) VALUES ('311', '202511', 12, 345.50)")
+        central.ExecuteNonQuery("INSERT INTO REDEMPTIONHISTORY (VENDORID, MONTHOFREDEMPTION, NUMFIREDEEMED, AMOUNTOFFIREDEEMED) VALUES ('311', '202603', 8, 210.25)")
+
+        Dim history As New RedemptionHistoryItems
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(ServiceInstance.VendorServices().GetRedemptionHistory("311", 2026), history)
+
+        Assert.Equal(555.75D, history.Cast(Of RedemptionHistoryItem)().Sum(Function(i) i.FoodInstrumentsRedeemedAmount))
+    End Sub
+
 End Class
