@@ -7,7 +7,7 @@ Public Class VendorRedemptionHistoryReportMapping
         ' MONTHOFREDEMPTION maps to MonthYearOfRedemption here but to MonthOfRedemption in the
         ' profile redemption mapping. Check which property the data class has before copying a
         ' mapping between the two.
-        MyBase.New("VendorRedemptionHistory", "RedemptionHistoryItems")
+        MyBase.New("VendorRedemptionHistory", "RedemptionHistoryItem")
         Me.TTXFieldMappings = New TTXFieldMapping() { _
                            New TTXFieldMapping("VENDORID", "VendorID"), _
                            New TTXFieldMapping("VENDORNAME", "VendorName"), _
