@@ -62,7 +62,7 @@ Public Class VendorListOnlineJobTests
         Dim central = mServices.NewCentralHelper()
         central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('341', 'Birch Market', '3')")
         central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('342', 'Cedar Market', '3')")
-        Dim agent = Instance.VendorServicesAgent()
+        Dim agent As New VendorServicesAgent()
         Assert.Equal(WIC.Common.Utilities.VendorGeographicAreaMode.ZipCounty, agent.GetVendorGeographicAreaMode())
         Dim monitor As DataRow = agent.GetVendorMonitoringResources().Tables("MonitorResource").Rows(0)
         Dim visit As New dsMonitoringVisit
