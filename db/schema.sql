@@ -2802,6 +2802,36 @@ CREATE TABLE MONITORRESOURCE (
     PRIMARY KEY (MONITORRESOURCEID)
 );
 
+-- OnlineProfile: the vendors' web access accounts (059 dsOnlineProfile; VendorManager.GetOnlineProfiles and
+-- SaveOnlineProfiles, 064 FrmOnlineProfile, Manage Web Access).
+CREATE TABLE OnlineProfile (
+    ONLINEPROFILEID int NOT NULL,
+    USERNAME varchar(50) NULL,
+    PASSWORD varchar(100) NULL,
+    VENDORID varchar(6) NULL,
+    OLDVENDORID varchar(6) NULL,
+    VENDORNAME varchar(50) NULL,
+    FIRSTNAME varchar(50) NULL,
+    LASTNAME varchar(50) NULL,
+    TELEPHONE varchar(10) NULL,
+    EMAIL varchar(100) NULL,
+    ACTIVE varchar(1) NULL,
+    LOCKED varchar(1) NULL,
+    EXPIRATIONDATE datetime NULL,
+    SECURITYQUESTIONID1 varchar(10) NULL,
+    SECURITYANSWER1 varchar(100) NULL,
+    SECURITYQUESTIONID2 varchar(10) NULL,
+    SECURITYANSWER2 varchar(100) NULL,
+    SECURITYQUESTIONID3 varchar(10) NULL,
+    SECURITYANSWER3 varchar(100) NULL,
+    LASTLOGINATTEMPT datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (ONLINEPROFILEID)
+);
+
 -- OnDemandBankPaidFileProcess: WIC/Common/Mapping/OnDemandBankPaidFileProcessMapping.vb
 CREATE TABLE OnDemandBankPaidFileProcess (
     OnDemandBankPaidFileProcessID int NULL,
