@@ -78,6 +78,27 @@ Public Class ParticipantListJobTests
     End Sub
 
     <Fact>
+    Public Sub AGroupClassIsCreditedWithItsTopicsToACertifiedMemberOnSiteAndNotToOneWithoutCertification()
+        ' P5 Work with On-site Group (frmOnSiteGroup) at the North Clinic: the listed members included, two topics chosen.
+        AddMember("80000011", "80000011", "Soto", "Ana", "06/01/1995", "P")
+        AddMember("80000012", "80000012", "Soto", "Bea", "06/01/1996", "N")
+        mServer.NewHelper().ExecuteNonQuery("UPDATE MEMBER SET VALIDCERTIFICATION = 'Y' WHERE STATEWICID = '80000011'")
+        Dim agent = Instance.ParticipantServicesAgent()
+        agent.ToggleOnSite("80000011", Now.ToString("MMddyyyyHHmmss"), "010-012")
+        agent.ToggleOnSite("80000012", Now.ToString("MMddyyyyHHmmss"), "010-012")
+        Dim onSite = agent.GetOnSiteList("010-012", "", False)
+        For Each item As OnSiteListItem In onSite
+            item.ModifyUserID = "clinic1"
+        Next
+
+        Dim log = agent.CreditGroupClass(onSite, {3, 4, 0})
+
+        Assert.Equal({"Group class for 80000011 credited successfully", "Group class for 80000012 not credited since the Member does not have a Valid Certification"}, log.Cast(Of WIC.Common.LogItem)().Select(Function(l) l.EventText).OrderBy(Function(t) t))
+        Dim topics As DataTable = mServer.NewHelper().ExecuteDataSet("SELECT i.TOPICCD, c.CONTACTMETHOD, c.CONTACTTYPE FROM EDUCATIONCONTACTITEM i JOIN EDUCATIONCONTACT c ON c.STATEWICID = i.STATEWICID AND c.CONTACTDATE = i.CONTACTDATE WHERE i.STATEWICID = '80000011' ORDER BY i.TOPICCD").Tables(0)
+        Assert.Equal({"3:2:2", "4:2:2"}, topics.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString() & ":" & CStr(r(1)) & ":" & CStr(r(2))))
+    End Sub
+
+    <Fact>
     Public Sub UnlockLockedHouseholdListsTheAgencysOpenLocksAndUnlocksOne()
         ' What frmUnlockLockedHousehold (X3) shows and does: the open household locks of the agency, one unlocked.
         AddMember("90000071", "90000071", "Ngata", "Aroha", "02/01/2024", "C")
