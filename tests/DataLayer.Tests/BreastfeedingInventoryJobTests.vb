@@ -141,6 +141,10 @@ Public Class BreastfeedingEquipmentInventoryJobTests
 
         ' The pumps come in (frmManageInventory) and both are consigned to the clinic.
         Dim inventoryId = AddPumps("SN900", "SN901")
+        ' Manage Inventory's Add offers the product (GetProducts) with its name and the stock record it adds to.
+        Dim product = manager.GetProducts().Cast(Of ProductListItem)().Single(Function(p) p.ProductId = 10)
+        Assert.Equal("Medela Pump In Style Double", product.ProductName)
+        Assert.Equal(inventoryId, product.InventoryID)
         Assert.Equal({"SN900", "SN901"}, manager.GetBFInventoryList(10, "").Cast(Of BFInventoryListItem)().Select(Function(r) r.SerialNumber).OrderBy(Function(s) s))
         ConsignToClinic("SN900")
         ConsignToClinic("SN901")

@@ -7,7 +7,7 @@ Imports WIC.Windows.Common
 
 Namespace WIC.Windows.Inventory
 ''' <summary>
-''' Dialog that records serial numbers for received items: EDIT mode collects one ID per item up to
+''' Dialog that records serial numbers for received items: AddNew mode (Manage Inventory's Add) collects one ID per item up to
 ''' Quantity, and MODIFY mode edits and saves one existing item through the inventory service.
 ''' </summary>
 Public Class frmInventoryItem
@@ -187,7 +187,7 @@ Public Class frmInventoryItem
         Try
             GetValuesFromControls()
             Verify()
-            If (mFormMode = FormModeTypeEnum.EDIT) Then
+            If (mFormMode = FormModeTypeEnum.AddNew) Then
                 mInventoryItems.Add(mInventoryItem)
 
             ElseIf (mFormMode = FormModeTypeEnum.MODIFY) Then
@@ -213,9 +213,9 @@ Public Class frmInventoryItem
     End Sub
 
     Private Sub frmInventoryItem_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        ' Closing an EDIT session with Cancel or the close box asks for confirmation; answering No
+        ' Closing an AddNew session with Cancel or the close box asks for confirmation; answering No
         ' keeps the dialog open and the entered IDs intact.
-        If ((mFormMode = FormModeTypeEnum.EDIT) And (Me.DialogResult = DialogResult.Cancel) And (mCount <= mQuantity)) Then
+        If ((mFormMode = FormModeTypeEnum.AddNew) And (Me.DialogResult = DialogResult.Cancel) And (mCount <= mQuantity)) Then
             If MsgBox(mResourceManager.GetString(10538D), MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then
                 e.Cancel = True
             End If
@@ -316,7 +316,7 @@ Public Class frmInventoryItem
         If mFormMode = FormModeTypeEnum.MODIFY Then
             btnAdd.Enabled = False
             btnOk.Enabled = True
-        ElseIf mFormMode = FormModeTypeEnum.EDIT Then
+        ElseIf mFormMode = FormModeTypeEnum.AddNew Then
             If mQuantity = 1 Then
                 btnAdd.Enabled = False
                 btnOk.Enabled = True
@@ -352,8 +352,8 @@ Public Class frmInventoryItem
     End Sub
 
     Private Sub GetValuesFromControls()
-        If mFormMode = FormModeTypeEnum.EDIT Then
-            ' In EDIT mode each entry needs its own object, because earlier ones are already in
+        If mFormMode = FormModeTypeEnum.AddNew Then
+            ' In AddNew mode each entry needs its own object, because earlier ones are already in
             ' the collection. MODIFY reuses the item loaded in Initialize so its other fields are
             ' kept.
             mInventoryItem = New InventoryItem
