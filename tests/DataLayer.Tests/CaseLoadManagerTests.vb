@@ -38,3 +38,22 @@ Public Class CaseLoadManagerTests
     End Sub
 
 End Class
+
+''' <summary>P9 Calculate Estimated Eligible Caseload (060 frmEstimatedEligibleCaseload, frmAddMonth: a new month).</summary>
+Public Class EstimatedEligibleCaseloadJobTests
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        server.UseAsLocalDatabase()
+    End Sub
+
+    <Fact>
+    Public Sub ANewMonthGivesEachShippedClinicAnEstimateInItsCounty()
+        Dim manager As New CaseLoadManager()
+        manager.SaveEligibleEstimatesMonth("202612")
+
+        Dim central = manager.GetEligibleEstimates("011").Cast(Of EligibleEstimate)().Single(Function(e) e.EstimateDate = "202612")
+        Assert.Equal("001", central.CountyCode)
+    End Sub
+
+End Class
