@@ -292,13 +292,15 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
 #End Region
 
 #Region "Values"
-        ''' <summary>The text shown: "" while nothing is entered, else the text with its literals.</summary>
+        ''' <summary>The text shown: "" while nothing is entered, else the text with its literals. A date or time
+        ''' set as text in another form ("8:00 AM") is shown in the mask's form ("08:00 AM").</summary>
         Public Overrides Property Text() As String
             Get
                 If Not String.IsNullOrEmpty(Mask) AndAlso Not HasInput() Then Return ""
                 Return MyBase.Text
             End Get
             Set(ByVal value As String)
+                If (mKind = MaskKind.Date OrElse mKind = MaskKind.Time) AndAlso Microsoft.VisualBasic.IsDate(value) Then value = CDate(value).ToString(mDateFormat, CultureInfo.InvariantCulture)
                 MyBase.Text = value
             End Set
         End Property
