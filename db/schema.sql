@@ -3156,6 +3156,25 @@ CREATE TABLE DIRECTDISTRIBUTIONTRANS (
     PRIMARY KEY (DIRECTDISTRIBUTIONTRANSID)
 );
 
+-- DirectDistributionConfiguration: SystemConfiguration.vb (SaveSystemConfigurationItems), dsSystemConfiguration
+CREATE TABLE DirectDistributionConfiguration (
+    LocationID int NOT NULL,
+    AppID varchar(50) NULL,
+    AppName varchar(50) NULL,
+    ComputerName varchar(50) NULL,
+    QuickBooksDataName varchar(100) NULL,
+    QuickBooksVersion varchar(20) NULL,
+    ScaleConnected varchar(1) NULL,
+    ScaleCommPort varchar(10) NULL,
+    ScaleSettings varchar(50) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    ModifyFlag varchar(1) NULL,
+    PRIMARY KEY (LocationID)
+);
+
 -- DIRECTDISTRIBUTIONTRANSITEM: Mapping/DirectDistributionTransItemMapping.vb
 CREATE TABLE DIRECTDISTRIBUTIONTRANSITEM (
     DIRECTDISTRIBUTIONTRANSID int NOT NULL,

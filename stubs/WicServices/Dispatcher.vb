@@ -50,6 +50,7 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices.GetPregnancyByStatewicid", "GetPostpartumByStatewicid"},
             {"SystemService.IsClinicsUsedByAnotherUser", "IsClinicUsedByAnotherUser"},
             {"CalendarServices.IsApptScheduledForDuration", "AppointmentsScheduledForResourceDateTimeDuration"},
+            {"DirectDistributionServices.SaveGroceryListTrans", "SaveDirectDistTrans"},
             {"VendorServices.GetAllUPCsWithDI", "GetAllUPCsWithADistributionID"},
             {"VendorServices.GetSelectedVendorWithZone", "GetSelectedVendorWithZones"},
             {"VendorServices.GetZones", "GetZone"},

@@ -1,0 +1,28 @@
+-- uspReportGetFoodCenterUPCData: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- The food handed out at the direct-distribution counter (048 DIRFoodDistributionManager.LoadDIRFoodDistributed, for
+-- the food distribution reports of 001 frmGenerateReports and 062 FoodCenterUPCReportInvoker): a row for each item of
+-- each redemption (DIRECTDISTRIBUTIONTRANS / DIRECTDISTRIBUTIONTRANSITEM) in the date range, with the participant's
+-- agency and clinic, the item's food category and description, the brand item handed out and the units redeemed.
+-- An agency or clinic list (ids with commas) keeps the rows of those agencies or clinics; a parameter not given keeps all.
+-- Parameters: @pStartDate datetime, @pEndDate datetime, @pAgencyIds varchar(8000), @pServiceSiteIDs varchar(8000), @pIncludeDetail bit, @pIncludeSummary bit
+SET NOCOUNT ON;
+DECLARE @rows TABLE (AgencyID varchar(3), AgencyName varchar(50), ServiceSiteId varchar(3), ServiceSiteName varchar(50),
+                     BaseFoodCategoryDescription varchar(30), ItemDescription varchar(60), UPCCD varchar(20),
+                     UPCDescription varchar(60), RedeemedQty decimal(18,2));
+INSERT INTO @rows
+SELECT m.AGENCYID AS AgencyID, a.NAME AS AgencyName, m.SERVICESITEID AS ServiceSiteId, s.SERVICESITENAME AS ServiceSiteName,
+       c.DESCRIPTION AS BaseFoodCategoryDescription, d.DESCRIPTION AS ItemDescription,
+       (SELECT b.BRANDFOODITEM FROM V_DIRECTDIST_BRAND_FOOD_ITEMS b WHERE b.INVENTORYID = i.INVENTORYID LIMIT 1) AS UPCCD,
+       d.DESCRIPTION AS UPCDescription, i.INVENTORYQTY AS RedeemedQty
+FROM DIRECTDISTRIBUTIONTRANS t
+JOIN DIRECTDISTRIBUTIONTRANSITEM i ON i.DIRECTDISTRIBUTIONTRANSID = t.DIRECTDISTRIBUTIONTRANSID
+JOIN MEMBER m ON m.STATEWICID = t.STATEWICID
+LEFT JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = m.AGENCYID AND s.SERVICESITEID = m.SERVICESITEID
+LEFT JOIN FOODDISTRIBUTIONITEM d ON d.DISTRIBUTIONITEMID = i.DISTRIBUTIONITEMID
+LEFT JOIN BASEFOODCATEGORY c ON c.BASEFOODCATEGORYID = d.BASEFOODCATEGORYID
+WHERE (@pStartDate IS NULL OR t.TRANSDT >= @pStartDate)
+  AND (@pEndDate IS NULL OR t.TRANSDT < DATEADD(day, 1, @pEndDate))
+  AND (@pAgencyIds IS NULL OR (',' || @pAgencyIds || ',') LIKE ('%,' || m.AGENCYID || ',%'))
+  AND (@pServiceSiteIDs IS NULL OR (',' || @pServiceSiteIDs || ',') LIKE ('%,' || m.SERVICESITEID || ',%'));
+SELECT * FROM @rows ORDER BY BaseFoodCategoryDescription, ItemDescription;
