@@ -291,10 +291,12 @@ Partial Public Class CtlReportInputBase
 
 #Region " (Private) Method - cboGrantee_EnabledChanged "
 
+  ' A list is cleared when its own control is turned off, not when the whole dialog is (Mono disables a form while
+  ' a modal window, such as a message box, is open over it).
   Private Sub cboGrantee_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboGrantee.EnabledChanged
     Try
       ' Disabling the grantee drop-down also clears the levels below it.
-      If Not cboGrantee.Enabled Then
+      If Not cboGrantee.Enabled AndAlso Me.Enabled Then
         'This disables all child grantees
         ClearGrantees()
       End If
@@ -329,7 +331,7 @@ Partial Public Class CtlReportInputBase
 
   Private Sub cboAgency_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAgency.EnabledChanged
     Try
-      If Not cboAgency.Enabled Then
+      If Not cboAgency.Enabled AndAlso Me.Enabled Then
         'This disables all child agencies
         ClearAgencies()
       End If
@@ -430,7 +432,7 @@ Partial Public Class CtlReportInputBase
 
   Private Sub cboClinic_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboClinic.EnabledChanged
     Try
-      If Not cboClinic.Enabled Then
+      If Not cboClinic.Enabled AndAlso Me.Enabled Then
         'This disables all child clinics
         ClearClinics()
       End If
@@ -445,7 +447,7 @@ Partial Public Class CtlReportInputBase
 
   Private Sub lstClinic_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstClinic.EnabledChanged
     Try
-      If Not lstClinic.Enabled Then
+      If Not lstClinic.Enabled AndAlso Me.Enabled Then
         'This disables all child clinics
         ClearClinics()
       End If

@@ -3,7 +3,8 @@
 -- the food distribution reports of 001 frmGenerateReports and 062 FoodCenterUPCReportInvoker): a row for each item of
 -- each redemption (DIRECTDISTRIBUTIONTRANS / DIRECTDISTRIBUTIONTRANSITEM) in the date range, with the participant's
 -- agency and clinic, the item's food category and description, the brand item handed out and the units redeemed.
--- An agency or clinic list (ids with commas) keeps the rows of those agencies or clinics; a parameter not given keeps all.
+-- An agency list (ids with commas) keeps the rows of those agencies, a food center list (lines "agency,clinic", as
+-- 061 CtlReportInputBase.ServiceSiteIDs gives them) the rows of those clinics; a parameter not given keeps all.
 -- Parameters: @pStartDate datetime, @pEndDate datetime, @pAgencyIds varchar(8000), @pServiceSiteIDs varchar(8000), @pIncludeDetail bit, @pIncludeSummary bit
 SET NOCOUNT ON;
 DECLARE @rows TABLE (AgencyID varchar(3), AgencyName varchar(50), ServiceSiteId varchar(3), ServiceSiteName varchar(50),
@@ -24,5 +25,5 @@ LEFT JOIN BASEFOODCATEGORY c ON c.BASEFOODCATEGORYID = d.BASEFOODCATEGORYID
 WHERE (@pStartDate IS NULL OR t.TRANSDT >= @pStartDate)
   AND (@pEndDate IS NULL OR t.TRANSDT < DATEADD(day, 1, @pEndDate))
   AND (@pAgencyIds IS NULL OR (',' || @pAgencyIds || ',') LIKE ('%,' || m.AGENCYID || ',%'))
-  AND (@pServiceSiteIDs IS NULL OR (',' || @pServiceSiteIDs || ',') LIKE ('%,' || m.SERVICESITEID || ',%'));
+  AND (@pServiceSiteIDs IS NULL OR (CHAR(13) || @pServiceSiteIDs || CHAR(13)) LIKE ('%' || CHAR(13) || m.AGENCYID || ',' || m.SERVICESITEID || CHAR(13) || '%'));
 SELECT * FROM @rows ORDER BY BaseFoodCategoryDescription, ItemDescription;

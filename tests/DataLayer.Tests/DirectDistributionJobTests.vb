@@ -20,7 +20,7 @@ Public Class DirectDistributionJobTests
         helper.ExecuteNonQuery("INSERT INTO DIRECTDISTRIBUTIONTRANSITEM (DIRECTDISTRIBUTIONTRANSID, LINEITEMSEQ, DISTRIBUTIONITEMID, INVENTORYQTY) VALUES (1, 1, 201, 2), (1, 2, 202, 1), (2, 1, 201, 3), (3, 1, 201, 5), (4, 1, 201, 7)")
 
         Dim data As New DataSet()
-        data.ReadXml(New IO.StringReader(ServiceInstance.DirectDistributionServices.GetDIRFoodDistributed("11/01/2026", "11/30/2026", "010", "011", False, True)))
+        data.ReadXml(New IO.StringReader(ServiceInstance.DirectDistributionServices.GetDIRFoodDistributed("11/01/2026", "11/30/2026", "010", "010,011" & vbCr & "010,013", False, True)))
 
         Dim milk As DataRow = data.Tables("DIRFoodDistributed").Select("ItemDescription = 'Milk, 1 gallon'").Single()
         Assert.Equal({"Central Clinic", "5"}, {milk("ServiceSiteName"), CDec(milk("RedeemedQty")).ToString("0")})
