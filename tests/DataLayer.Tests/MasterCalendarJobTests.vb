@@ -1,7 +1,7 @@
 Imports System.Data
 Imports WIC.ServiceAgents
 
-''' <summary>MasterCalendar's jobs (M1, M2, M4) as its windows call the calendar service, on the web services stand-in.</summary>
+''' <summary>MasterCalendar's jobs (M1, M2, M3, M4) as its windows call the calendar service, on the web services stand-in.</summary>
 Public Class MasterCalendarJobTests
     Implements IClassFixture(Of WebServicesStandIn)
 
@@ -37,6 +37,21 @@ Public Class MasterCalendarJobTests
         Dim written = mServices.NewCentralHelper().ExecuteDataSet("SELECT STARTTIME, ENDTIME FROM RESOURCESCHEDULE WHERE APPOINTMENTRESOURCEID = 7").Tables(0).Rows.Cast(Of DataRow)()
         Assert.Equal({"0900", "1100"}, {written.Single()("STARTTIME"), written.Single()("ENDTIME")})
         Assert.Contains(monday.ToString("MM/dd/yyyy") & " - ", log.ToString())
+    End Sub
+
+    <Fact>
+    Public Sub CopyingAScheduleToAnotherClinicCopiesTheDaysAndTheirHoursButNotOntoAHoliday()
+        Dim helper = mServices.NewCentralHelper()
+        For Each day As Date In {mMonday.AddDays(14), mMonday.AddDays(15)}
+            helper.ExecuteNonQuery("INSERT INTO BUSINESSDAY (AGENCYID, SERVICESITEID, BUSINESSDATE) VALUES ('010', '011', '" & day.ToString("yyyy-MM-dd") & "')")
+            helper.ExecuteNonQuery("INSERT INTO BUSINESSHOUR (AGENCYID, SERVICESITEID, BUSINESSDATE, STARTTIME, ENDTIME) VALUES ('010', '011', '" & day.ToString("yyyy-MM-dd") & "', '0830', '1630')")
+        Next
+        helper.ExecuteNonQuery("INSERT INTO HOLIDAY (AGENCYID, SERVICESITEID, HOLIDAYDATE, DESCRIPTION) VALUES ('010', '012', '" & mMonday.AddDays(15).ToString("yyyy-MM-dd") & "', 'Founders Day')")
+
+        ServiceInstance.CalendarServices.CopyClinicSchedule("010", "011", "012", mMonday.AddDays(14), mMonday.AddDays(15))
+
+        Dim copied = helper.ExecuteDataSet("SELECT BUSINESSDATE, STARTTIME, ENDTIME FROM BUSINESSHOUR WHERE SERVICESITEID = '012' AND BUSINESSDATE >= '" & mMonday.AddDays(14).ToString("yyyy-MM-dd") & "'").Tables(0).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal({mMonday.AddDays(14), CObj("0830"), CObj("1630")}, {CDate(copied("BUSINESSDATE")).Date, copied("STARTTIME"), copied("ENDTIME")})
     End Sub
 
     <Fact>
