@@ -76,4 +76,30 @@ Public Class RebateJobTests
         Assert.Equal("EM123456US", letter("REFERENCE"))
     End Sub
 
+    ''' <summary>Fm4 supplier rebate report (049 SupplierRebate over GetSupplierRebate): the month's paid formula checks.</summary>
+    <Fact>
+    Public Sub TheSupplierRebateReportCountsTheMonthsPaidFormulaAtTheAgreementsRebate()
+        Dim helper = mServer.NewHelper()
+        For Each sql As String In {
+            "INSERT INTO REBATEMFCTRPRODUCT (SUPPLIERID, PRODUCTID, BASEFOODCATEGORYID, UOMCD, PRODUCTDESC) VALUES (1, 8, 'IF', 'CN', 'Milk formula 12.4 oz')",
+            "INSERT INTO REBATEAGREEMENT (SUPPLIERID, AGREEMENTID, AGREEMENTTITLE, EFFECTIVEDT, EXPIRATIONDT) VALUES (1, 8, 'Formula 2026', '10/01/2026', '09/30/2027')",
+            "INSERT INTO REBATESCHEDULE (AGREEMENTID, SUPPLIERID, SCHEDULEID, ADJEFFECTIVEDT) VALUES (8, 1, 1, '10/01/2026')",
+            "INSERT INTO REBATEAGREEMENTITEM (SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, REBATEPERUNIT) VALUES (1, 8, 1, 8, 2.5)",
+            "INSERT INTO REBATEAGREEMENTITEMRX (SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, DISTRIBUTIONITEMID) VALUES (1, 8, 1, 8, 102)",
+            "INSERT INTO PEERGROUPFOODITEM (PEERGROUP, DISTRIBUTIONITEMID, AVERAGEPRICE, OVERRIDEPRICE) VALUES (1, 102, 15, 0)",
+            "INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, ISSUEDDATE, PARTICIPATIONDATE, COMPLIANCEBUY) VALUES (9011, '11/01/2026', '202611', 'N')",
+            "INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, DELIVERYSYSTEMTYPE, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, PEERGROUP) VALUES (90011, 9011, '1000011', 'C', 'F', 45, '11/10/2026', 1)",
+            "INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY) VALUES (90011, 102, 4)"}
+            helper.ExecuteNonQuery(sql)
+        Next
+
+        Dim report As New SupplierRebate() With {.SelectedYearMonth = "202611", .SupplierID = 1, .ReportHeading = "Supplier rebate"}
+        Dim row As DataRow = report.GetReportData(True, False).GetReportData().Tables(0).Rows.Cast(Of DataRow)().Single()
+
+        ' $45 paid at $15 an item: 3 units of the 4 on the check, at $2.50 each.
+        Assert.Equal(3L, CLng(row("CalculatedUnitsPurchased")))
+        Assert.Equal(7.5D, CDec(row("RebateDollars")))
+        Assert.Equal(0, report.GetReportData(False, True).GetReportData().Tables(0).Rows.Count)
+    End Sub
+
 End Class
