@@ -560,6 +560,11 @@ Friend Module TSql
                                     L(i) = W("getdate()")
                                 Case "INSERT"
                                     If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("INTO", "OR") Then L.Insert(nx, W("INTO "))
+                                Case "UPDATE"
+                                    If nt IsNot Nothing AndAlso nt.IsName AndAlso UpdateFromJoin(L, nx) Then
+                                        i += 1
+                                        Continue While
+                                    End If
                                 Case "DELETE"
                                     If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("FROM") AndAlso DeleteFromJoin(L, i, nx) Then
                                         i += 1
@@ -584,6 +589,7 @@ Friend Module TSql
         Next
         DatePlus(L, ctx)
         Concatenation(L, ctx)
+        NumberComparison(L, ctx)
         Return Join(L)
     End Function
 
@@ -620,7 +626,96 @@ Friend Module TSql
         End While
         Dim f As Integer = NextSig(L, tEnd)
         If f >= L.Count OrElse Not L(f).Isw("FROM") Then Return False
-        Dim aliasName As String = L(tEnd).Name
+        Dim table As List(Of Tok) = FromTable(L, f, L(tEnd).Name)
+        If table Is Nothing Then Return False
+        Dim targetToks As List(Of Tok) = L.GetRange(target, tEnd - target + 1)
+        Dim head As New List(Of Tok) From {New Tok(TK.Space, " "), W("FROM"), New Tok(TK.Space, " ")}
+        head.AddRange(table)
+        head.AddRange({New Tok(TK.Space, " "), W("WHERE"), New Tok(TK.Space, " "), W("rowid"), New Tok(TK.Space, " "), W("IN"), New Tok(TK.Space, " "),
+                       New Tok(TK.LParen, "("), W("SELECT"), New Tok(TK.Space, " ")})
+        head.AddRange(targetToks)
+        head.AddRange({New Tok(TK.Dot, "."), W("rowid"), New Tok(TK.Space, " ")})
+        L.RemoveRange(target, tEnd - target + 1)
+        L.InsertRange(del + 1, head)
+        L.Add(New Tok(TK.RParen, ")"))
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' UPDATE a SET a.c = ... FROM t a, u b WHERE ... (a: t's alias or t's name) becomes SQLite's UPDATE t AS a SET c = ...
+    ''' FROM (SELECT 1), u b WHERE ...: the target stands out of the FROM list, and the ON condition of a JOIN that
+    ''' follows it (FROM t a JOIN u b ON c) goes to the WHERE; False, and nothing changed, for another UPDATE.
+    ''' </summary>
+    Private Function UpdateFromJoin(ByVal L As List(Of Tok), ByVal target As Integer) As Boolean
+        Dim st As Integer = NextSig(L, target)
+        If st >= L.Count OrElse Not L(st).Isw("SET") Then Return False
+        Dim f As Integer = -1
+        Dim d As Integer = 0
+        For k = st + 1 To L.Count - 1
+            If L(k).Kind = TK.LParen Then d += 1
+            If L(k).Kind = TK.RParen Then d -= 1
+            If d = 0 AndAlso L(k).Isw("FROM") Then
+                f = k
+                Exit For
+            End If
+        Next
+        If f < 0 Then Return False
+        Dim aliasTok As Tok = L(target)
+        Dim first, last As Integer
+        Dim table As List(Of Tok) = FromTable(L, f, aliasTok.Name, first, last)
+        If table Is Nothing Then Return False
+        L.RemoveRange(first, last - first + 1)
+        L.InsertRange(first, {New Tok(TK.LParen, "("), W("SELECT"), New Tok(TK.Space, " "), New Tok(TK.Num, "1"), New Tok(TK.RParen, ")")})
+        Dim jn As Integer = NextSig(L, first + 4)
+        If first = NextSig(L, f) AndAlso jn < L.Count AndAlso L(jn).Isw("JOIN", "INNER") Then
+            ' the target's JOIN: FROM x WHERE (its ON condition) AND ...
+            If L(jn).Isw("INNER") Then jn = NextSig(L, jn)
+            Dim onAt As Integer = -1, condEnd As Integer = L.Count, whereAt As Integer = -1
+            d = 0
+            For k = jn + 1 To L.Count - 1
+                If L(k).Kind = TK.LParen Then d += 1
+                If L(k).Kind = TK.RParen Then d -= 1
+                If d <> 0 Then Continue For
+                If onAt < 0 AndAlso L(k).Isw("ON") Then
+                    onAt = k
+                ElseIf onAt >= 0 AndAlso condEnd = L.Count AndAlso (L(k).Kind = TK.Comma OrElse L(k).Isw("JOIN", "INNER", "LEFT", "RIGHT", "CROSS", "WHERE", "GROUP", "ORDER")) Then
+                    condEnd = k
+                End If
+                If L(k).Isw("WHERE") Then whereAt = k
+            Next
+            If onAt < 0 Then Return False
+            Dim cond As New List(Of Tok) From {New Tok(TK.Space, " "), New Tok(TK.LParen, "(")}
+            cond.AddRange(L.GetRange(onAt + 1, condEnd - onAt - 1))
+            cond.Add(New Tok(TK.RParen, ")"))
+            If whereAt >= 0 Then
+                cond.AddRange({New Tok(TK.Space, " "), W("AND"), New Tok(TK.Space, " ")})
+                L.InsertRange(whereAt + 1, cond)
+            Else
+                cond.Insert(0, W(" WHERE"))
+                L.AddRange(cond)
+            End If
+            L.RemoveRange(onAt, condEnd - onAt)
+            L.RemoveRange(first, jn - first + 1)
+        End If
+        ' the columns set are named without their table (SET a.c = ... becomes SET c = ...)
+        Dim j As Integer = st
+        While j < f
+            If L(j).Kind = TK.LParen Then d += 1
+            If L(j).Kind = TK.RParen Then d -= 1
+            Dim c As Integer = NextSig(L, j)
+            If d = 0 AndAlso (j = st OrElse L(j).Kind = TK.Comma) AndAlso c + 2 < f AndAlso L(c).IsName AndAlso L(c + 1).Kind = TK.Dot Then
+                L.RemoveRange(c, 2)
+                f -= 2
+            End If
+            j += 1
+        End While
+        L.RemoveAt(target)
+        L.InsertRange(target, table.Concat({New Tok(TK.Space, " "), W("AS"), New Tok(TK.Space, " "), aliasTok}))
+        Return True
+    End Function
+
+    ''' <summary>The table of the FROM list at f that is named, or aliased, aliasName (first and last: where it stands, with its alias); Nothing where none is.</summary>
+    Private Function FromTable(ByVal L As List(Of Tok), ByVal f As Integer, ByVal aliasName As String, Optional ByRef first As Integer = 0, Optional ByRef last As Integer = 0) As List(Of Tok)
         Dim table As List(Of Tok) = Nothing
         Dim d As Integer = 0
         For k = f + 1 To L.Count - 1
@@ -639,21 +734,12 @@ Friend Module TSql
             Dim aliased As Boolean = a < L.Count AndAlso L(a).IsName AndAlso L(a).Name.Equals(aliasName, StringComparison.OrdinalIgnoreCase)
             If named OrElse aliased Then
                 table = L.GetRange(k, e - k + 1)
+                first = k
+                last = If(aliased, a, e)
                 Exit For
             End If
         Next
-        If table Is Nothing Then Return False
-        Dim targetToks As List(Of Tok) = L.GetRange(target, tEnd - target + 1)
-        Dim head As New List(Of Tok) From {New Tok(TK.Space, " "), W("FROM"), New Tok(TK.Space, " ")}
-        head.AddRange(table)
-        head.AddRange({New Tok(TK.Space, " "), W("WHERE"), New Tok(TK.Space, " "), W("rowid"), New Tok(TK.Space, " "), W("IN"), New Tok(TK.Space, " "),
-                       New Tok(TK.LParen, "("), W("SELECT"), New Tok(TK.Space, " ")})
-        head.AddRange(targetToks)
-        head.AddRange({New Tok(TK.Dot, "."), W("rowid"), New Tok(TK.Space, " ")})
-        L.RemoveRange(target, tEnd - target + 1)
-        L.InsertRange(del + 1, head)
-        L.Add(New Tok(TK.RParen, ")"))
-        Return True
+        Return table
     End Function
 
     ''' <summary>
@@ -827,7 +913,9 @@ Friend Module TSql
 
     ''' <summary>
     ''' T-SQL joins strings with +, SQLite with ||: a chain a + b + c whose operands include a string (a literal,
-    ''' a text column, a text variable, a string function) becomes a || b || c.
+    ''' a text column, a text variable, a string function) becomes a || b || c. A string + a number is an addition
+    ''' (T-SQL makes the string a number: LEFT(m, 4) + 1 is the next year), and so is a CASE whose one result is
+    ''' such a sum: its string results are made numbers (0 + r), as T-SQL gives the CASE the number's type.
     ''' </summary>
     Private Sub Concatenation(ByVal L As List(Of Tok), ByVal ctx As IRewriteContext)
         Dim plus As New List(Of Integer)
@@ -839,23 +927,78 @@ Friend Module TSql
         Next
         If plus.Count = 0 Then Return
         Dim mark(plus.Count - 1) As Boolean
+        Dim numeric(plus.Count - 1) As Boolean
         Dim rightEnd(plus.Count - 1) As Integer
         For n = 0 To plus.Count - 1
             Dim le As Integer = PrevSig(L, plus(n))
             Dim rs As Integer = NextSig(L, plus(n))
             If rs >= L.Count Then Continue For
             rightEnd(n) = OperandEnd(L, rs)
-            mark(n) = IsStringy(L, OperandStart(L, le), le, ctx) OrElse IsStringy(L, rs, rightEnd(n), ctx)
+            numeric(n) = L(le).Kind = TK.Num OrElse (L(rightEnd(n)).Kind = TK.Num AndAlso (rs = rightEnd(n) OrElse L(rs).Kind = TK.Op))
+            mark(n) = Not numeric(n) AndAlso (IsStringy(L, OperandStart(L, le), le, ctx) OrElse IsStringy(L, rs, rightEnd(n), ctx))
         Next
         For n = 1 To plus.Count - 1
-            If mark(n - 1) AndAlso NextSig(L, rightEnd(n - 1)) = plus(n) Then mark(n) = True
+            If mark(n - 1) AndAlso NextSig(L, rightEnd(n - 1)) = plus(n) AndAlso Not numeric(n) Then mark(n) = True
         Next
         For n = plus.Count - 2 To 0 Step -1
-            If mark(n + 1) AndAlso NextSig(L, rightEnd(n)) = plus(n + 1) Then mark(n) = True
+            If mark(n + 1) AndAlso NextSig(L, rightEnd(n)) = plus(n + 1) AndAlso Not numeric(n) Then mark(n) = True
         Next
         For n = 0 To plus.Count - 1
             If mark(n) Then L(plus(n)) = New Tok(TK.Op, "||")
         Next
+        For n = plus.Count - 1 To 0 Step -1
+            If Not numeric(n) Then Continue For
+            ' a CASE with this sum as a result: its other results that are strings become numbers
+            Dim c As Integer = -1
+            Dim d As Integer = 0
+            For k = plus(n) - 1 To 0 Step -1
+                If L(k).Kind = TK.RParen OrElse L(k).Isw("END") Then d += 1
+                If L(k).Kind = TK.LParen OrElse L(k).Isw("CASE") Then d -= 1
+                If d < 0 Then
+                    If L(k).Isw("CASE") Then c = k
+                    Exit For
+                End If
+            Next
+            If c < 0 Then Continue For
+            Dim e As Integer = OperandEnd(L, c)
+            d = 0
+            For k = e - 1 To c + 1 Step -1
+                If L(k).Kind = TK.RParen OrElse L(k).Isw("END") Then d += 1
+                If L(k).Kind = TK.LParen OrElse L(k).Isw("CASE") Then d -= 1
+                If d <> 0 OrElse Not L(k).Isw("THEN", "ELSE") Then Continue For
+                Dim v As Integer = NextSig(L, k)
+                Dim ve As Integer = OperandEnd(L, v)
+                Dim after As Integer = NextSig(L, ve)
+                If after < L.Count AndAlso L(after).Isw("WHEN", "ELSE", "END") AndAlso IsStringy(L, v, ve, ctx) Then
+                    L.InsertRange(v, {New Tok(TK.Num, "0"), New Tok(TK.Op, "+")})
+                    For m = 0 To n
+                        If plus(m) >= v Then plus(m) += 2
+                    Next
+                End If
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' T-SQL compares a string with a number as numbers (RIGHT(m, 2) >= 10), SQLite a function's text as greater than
+    ''' any number: a string function compared with a number literal is made a number (0 + f(...)).
+    ''' </summary>
+    Private Sub NumberComparison(ByVal L As List(Of Tok), ByVal ctx As IRewriteContext)
+        Dim k As Integer = 0
+        While k < L.Count
+            Dim le As Integer = PrevSig(L, k)
+            Dim rs As Integer = NextSig(L, k)
+            If L(k).Kind = TK.Op AndAlso {"=", "<>", "!=", "<", ">", "<=", ">="}.Contains(L(k).Text) AndAlso le >= 0 AndAlso rs < L.Count Then
+                Dim f As Integer = -1
+                If L(rs).Kind = TK.Num AndAlso IsOperandEnd(L(le)) Then f = OperandStart(L, le)
+                If L(le).Kind = TK.Num Then f = rs
+                If f >= 0 AndAlso L(f).Kind = TK.Word AndAlso NextSig(L, f) < L.Count AndAlso L(NextSig(L, f)).Kind = TK.LParen AndAlso IsStringy(L, f, OperandEnd(L, f), ctx) Then
+                    L.InsertRange(f, {New Tok(TK.Num, "0"), New Tok(TK.Op, "+")})
+                    If f < k Then k += 2
+                End If
+            End If
+            k += 1
+        End While
     End Sub
 
     Private Function IsOperandEnd(ByVal t As Tok) As Boolean

@@ -50,4 +50,18 @@ Public Class VendorFolderJobTests
         Assert.Equal(555.75D, history.Cast(Of RedemptionHistoryItem)().Sum(Function(i) i.FoodInstrumentsRedeemedAmount))
     End Sub
 
+    ''' <summary>VF4: the Redemption tab's years are the vendor's fiscal years (October starts the next), newest first.</summary>
+    <Fact>
+    Public Sub AVendorsFiscalYearsAreListedNewestFirst()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO REDEMPTIONHISTORY (VENDORID, MONTHOFREDEMPTION, NUMFIREDEEMED, AMOUNTOFFIREDEEMED) VALUES ('312', '202409', 3, 50)")
+        central.ExecuteNonQuery("INSERT INTO REDEMPTIONHISTORY (VENDORID, MONTHOFREDEMPTION, NUMFIREDEEMED, AMOUNTOFFIREDEEMED) VALUES ('312', '202511', 4, 60)")
+        central.ExecuteNonQuery("INSERT INTO REDEMPTIONHISTORY (VENDORID, MONTHOFREDEMPTION, NUMFIREDEEMED, AMOUNTOFFIREDEEMED) VALUES ('312', '202503', 5, 70)")
+
+        Dim years As New FiscalYears
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(ServiceInstance.VendorServices().GetVendorFiscalYears("312"), years)
+
+        Assert.Equal({2026, 2025, 2024}, years.Cast(Of FiscalYear)().Select(Function(y) CInt(y.Year)).ToArray())
+    End Sub
+
 End Class

@@ -108,4 +108,24 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(2L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM ACTIONDATES")))
     End Sub
 
+    ''' <summary>
+    ''' V8: Recalculate (frmPeerGroupPricing) sets a peer group's average price of an item from its vendors' latest price
+    ''' lists, and its maximum price 10 percent over it.
+    ''' </summary>
+    <Fact>
+    Public Sub PeerGroupPricesAreRecalculatedFromTheLatestPriceLists()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, PEERGROUP) VALUES ('351', 'Aspen Market', '3', 1)")
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, PEERGROUP) VALUES ('352', 'Maple Market', '3', 1)")
+        central.ExecuteNonQuery("INSERT INTO VENDORPRICE (VENDORID, PRICELISTDATE, DISTRIBUTIONITEMID, VENDORPRICE, INCLUDEINAVG) VALUES ('351', '2025-01-01', 201, 9.00, 'Y')")
+        central.ExecuteNonQuery("INSERT INTO VENDORPRICE (VENDORID, PRICELISTDATE, DISTRIBUTIONITEMID, VENDORPRICE, INCLUDEINAVG) VALUES ('351', '2025-06-01', 201, 2.00, 'Y')")
+        central.ExecuteNonQuery("INSERT INTO VENDORPRICE (VENDORID, PRICELISTDATE, DISTRIBUTIONITEMID, VENDORPRICE, INCLUDEINAVG) VALUES ('352', '2025-06-01', 201, 4.00, 'Y')")
+        central.ExecuteNonQuery("INSERT INTO PEERGROUPFOODITEM (PEERGROUP, DISTRIBUTIONITEMID, AVERAGEPRICE, MAXPRICE) VALUES (1, 201, 0, 0)")
+
+        ServiceInstance.VendorServices().RecalculateAllPeerPrices()
+
+        Assert.Equal(3D, CDec(central.ExecuteScalar("SELECT AVERAGEPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 1 AND DISTRIBUTIONITEMID = 201")))
+        Assert.Equal(3.3D, CDec(central.ExecuteScalar("SELECT MAXPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 1 AND DISTRIBUTIONITEMID = 201")))
+    End Sub
+
 End Class
