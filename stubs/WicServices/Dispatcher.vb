@@ -142,6 +142,10 @@ Namespace Global.WicServicesStandIn
                         result = xml
                     End If
                     WriteElement(writer, operation & "Result", ns, ToWire(result, wire), wire)
+                ElseIf proxy IsNot Nothing AndAlso proxy.ReturnType Is GetType(String) Then
+                    ' A manager's Sub that serves an operation answering text has done its work: the empty text, which
+                    ' the callers read as success (Recalculation).
+                    WriteElement(writer, operation & "Result", ns, ToWire("", GetType(String)), GetType(String))
                 End If
                 Dim proxyOut() As ParameterInfo = If(proxy Is Nothing, parameters, proxy.GetParameters()).Where(Function(q) q.ParameterType.IsByRef).ToArray()
                 Dim k As Integer = 0

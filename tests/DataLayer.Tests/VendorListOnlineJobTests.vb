@@ -110,7 +110,7 @@ Public Class VendorListOnlineJobTests
 
     ''' <summary>
     ''' V8: Recalculate (frmPeerGroupPricing) sets a peer group's average price of an item from its vendors' latest price
-    ''' lists, and its maximum price 10 percent over it.
+    ''' lists, and its maximum price 10 percent over it; the empty answer tells the window it is done.
     ''' </summary>
     <Fact>
     Public Sub PeerGroupPricesAreRecalculatedFromTheLatestPriceLists()
@@ -122,8 +122,9 @@ Public Class VendorListOnlineJobTests
         central.ExecuteNonQuery("INSERT INTO VENDORPRICE (VENDORID, PRICELISTDATE, DISTRIBUTIONITEMID, VENDORPRICE, INCLUDEINAVG) VALUES ('352', '2025-06-01', 201, 4.00, 'Y')")
         central.ExecuteNonQuery("INSERT INTO PEERGROUPFOODITEM (PEERGROUP, DISTRIBUTIONITEMID, AVERAGEPRICE, MAXPRICE) VALUES (1, 201, 0, 0)")
 
-        ServiceInstance.VendorServices().RecalculateAllPeerPrices()
+        Dim result As String = ServiceInstance.VendorServices().RecalculateAllPeerPrices()
 
+        Assert.Equal("", result)
         Assert.Equal(3D, CDec(central.ExecuteScalar("SELECT AVERAGEPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 1 AND DISTRIBUTIONITEMID = 201")))
         Assert.Equal(3.3D, CDec(central.ExecuteScalar("SELECT MAXPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 1 AND DISTRIBUTIONITEMID = 201")))
     End Sub
