@@ -10526,6 +10526,18 @@ CREATE TABLE WHOLESALER (
     PRIMARY KEY (WHOLESALERID)
 );
 
+-- WHOLESALERTYPE: the kinds of a wholesaler (VendorManager's wholesaler queries and SaveWholesaler)
+CREATE TABLE WHOLESALERTYPE (
+    WHOLESALERTYPEID int NOT NULL,
+    WHOLESALERID int NOT NULL,
+    WHOLESALERTYPE int NOT NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WHOLESALERTYPEID)
+);
+
 -- V_EOD_SYSTEMDATETIME: the database's clock, which end-of-day processing (041 BatchProcessManager) stamps its changes with.
 CREATE VIEW V_EOD_SYSTEMDATETIME AS SELECT GETDATE() AS SystemDTTM;
 

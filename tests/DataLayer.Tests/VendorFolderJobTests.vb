@@ -64,4 +64,18 @@ Public Class VendorFolderJobTests
         Assert.Equal({2026, 2025, 2024}, years.Cast(Of FiscalYear)().Select(Function(y) CInt(y.Year)).ToArray())
     End Sub
 
+    ''' <summary>
+    ''' VF2: after an event is added the folder reloads the vendor's profile, whose wholesaler lists hold the wholesalers
+    ''' of each kind (grocery, pharmacy).
+    ''' </summary>
+    <Fact>
+    Public Sub TheWholesalersOfAKindAreListed()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO WHOLESALER (WHOLESALERID, NAME) VALUES (901, 'Valley Foods')")
+        central.ExecuteNonQuery("INSERT INTO WHOLESALERTYPE (WHOLESALERTYPEID, WHOLESALERID, WHOLESALERTYPE) VALUES (1, 901, 1)")
+
+        Assert.Contains("Valley Foods", ServiceInstance.VendorServices().GetWholesalers(1))
+        Assert.DoesNotContain("Valley Foods", ServiceInstance.VendorServices().GetWholesalers(2))
+    End Sub
+
 End Class
