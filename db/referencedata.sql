@@ -1013,6 +1013,10 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('INTERNALVNDRTYP', 'P', 'Pharmacy', 2, 'Y', 'Y', 'N');
 INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION, PERCENTOVER, BILLINGPERCENT, PERCENTOVERFORMULA, ISOVER50) VALUES (1, 'Large stores', '10', 100, 0, 'N');
 INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION, PERCENTOVER, BILLINGPERCENT, PERCENTOVERFORMULA, ISOVER50) VALUES (2, 'Small stores', '10', 100, 0, 'N');
+-- The high-risk vendor criteria (V9 High Risk Criteria): two factors and the total (TOT) that makes a vendor high risk.
+INSERT INTO HighRiskCriteria (HighRiskCriteriaID, Name, AutoAssign, Operator, Value, Tip, Factor, Include, SortOrder, Description, Description2, ValueFormat, DefaultValue) VALUES (1, 'Redemptions above the peer group average', 'N', '>', 150, 'R1', 1, 'Y', 0, 'Average redemption per benefit above this percent of the peer group''s', '', '#0', 150);
+INSERT INTO HighRiskCriteria (HighRiskCriteriaID, Name, AutoAssign, Operator, Value, Tip, Factor, Include, SortOrder, Description, Description2, ValueFormat, DefaultValue) VALUES (2, 'Complaints', 'N', '>=', 2, 'C1', 1, 'Y', 1, 'Complaints in the fiscal year at least', '', '#0', 2);
+INSERT INTO HighRiskCriteria (HighRiskCriteriaID, Name, AutoAssign, Operator, Value, Tip, Factor, Include, SortOrder, Description, Description2, ValueFormat, DefaultValue) VALUES (3, 'Total score', 'Y', '>=', 2, 'TOT', 0, 'Y', 2, 'A vendor whose factors add up to this is high risk', '', '#0', 2);
 INSERT INTO OTHEROWNERSHIPSTRUCTURE (OTHEROWNERSHIPSTRUCTUREID, DESCRIPTION) VALUES (1, 'Cooperative');
 INSERT INTO COMPLAINTTYPE (COMPLAINTTYPEID, DESCRIPTION, SORTVALUE) VALUES (1, 'Overcharging', 1);
 INSERT INTO COMPLAINTTYPE (COMPLAINTTYPEID, DESCRIPTION, SORTVALUE) VALUES (2, 'Rude staff', 2);

@@ -233,7 +233,8 @@ Public Class DgvColDescription
                     c = New System.Windows.Forms.DataGridViewColumn
                     c.CellTemplate = New System.Windows.Forms.DataGridViewTextBoxCell
             End Select
-            c.Width = d.Width
+            ' A width below the column's minimum (the "fit to content" 1) is taken as the minimum (Mono refuses it).
+            c.Width = Math.Max(d.Width, c.MinimumWidth)
             c.Frozen = d.Frozen
             c.Name = d.Name
             ' Wrapping is turned on only when the Name contains the marker. A custom HeaderText

@@ -129,4 +129,12 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(3.3D, CDec(central.ExecuteScalar("SELECT MAXPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 1 AND DISTRIBUTIONITEMID = 201")))
     End Sub
 
+    ''' <summary>V9: High Risk Criteria lists the shipped criteria, the total (TOT) that makes a vendor high risk among them.</summary>
+    <Fact>
+    Public Sub TheHighRiskCriteriaAreListed()
+        Dim criteria = New VendorServicesAgent().GetHighRiskCriterias()
+
+        Assert.Contains(criteria.Cast(Of HighRiskCriteria)(), Function(c) c.Tip = "TOT")
+    End Sub
+
 End Class
