@@ -155,6 +155,8 @@ Namespace WIC.Common
 		Private Sub SignalWorkComplete()
 			' The IsRunning flag is protected so we need to jump through a few hoops
 			Dim f As System.Reflection.FieldInfo = GetType(System.ComponentModel.BackgroundWorker).GetField("isRunning", BindingFlags.Instance Or BindingFlags.IgnoreCase Or BindingFlags.SetField Or BindingFlags.NonPublic)
+			' Mono's BackgroundWorker names the field _isRunning.
+			If f Is Nothing Then f = GetType(System.ComponentModel.BackgroundWorker).GetField("_isRunning", BindingFlags.Instance Or BindingFlags.NonPublic)
 			' Set IsRunning to false so consumers who are watching get the right
 			' value and the dispose call will work
 			If f IsNot Nothing Then
@@ -332,6 +334,8 @@ Namespace WIC.Common
 		Protected Overridable Sub SetBusy(ByVal Value As Boolean)
 			' The IsRunning flag is protected so we need to jump through a few hoops
 			Dim f As System.Reflection.FieldInfo = GetType(System.ComponentModel.BackgroundWorker).GetField("isRunning", BindingFlags.Instance Or BindingFlags.NonPublic)
+			' Mono's BackgroundWorker names the field _isRunning.
+			If f Is Nothing Then f = GetType(System.ComponentModel.BackgroundWorker).GetField("_isRunning", BindingFlags.Instance Or BindingFlags.NonPublic)
 			If f IsNot Nothing Then
 				f.SetValue(Me, Value)
 			End If

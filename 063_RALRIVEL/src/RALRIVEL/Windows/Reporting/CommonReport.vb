@@ -386,7 +386,7 @@ Namespace WIC.Windows.Reporting
 
                             ' The source index is absolute in the table, so it adds the rows
                             ' already placed on earlier sheets.
-                            varData = RecordSetTranslator.ToRecordset(mReportData, iCurrentDataRow + batch, iBatchSize, AddressOf SetProgress, sender)
+                            varData = RecordSetTranslator.ToRecordset(mReportData, iCurrentDataRow + batch, iBatchSize, AddressOf SetProgress, New Object() {sender})
 
                             If varData Is Nothing Then Exit Sub
 
@@ -400,9 +400,9 @@ Namespace WIC.Windows.Reporting
                                 If bgw.CancellationPending Then Exit Sub
                             End If
                         Finally
-                            If Not varData Is Nothing Then
+                            If Not varData Is Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(varData) Then
                                 ' Released in Finally so each batch's recordset is freed even when
-                                ' cancellation or an error leaves the method.
+                                ' cancellation or an error leaves the method; a recordset that is no COM object (the stand-in) has nothing to release.
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(varData)
                                 varData = Nothing
                             End If
