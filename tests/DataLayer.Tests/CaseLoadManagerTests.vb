@@ -57,3 +57,30 @@ Public Class EstimatedEligibleCaseloadJobTests
     End Sub
 
 End Class
+
+''' <summary>P9 Assigned Caseload (060 frmAssignedCaseload: the clinics' assigned caseloads, ParticipantManager.GetClinicCaseLoadListItems).</summary>
+Public Class AssignedCaseloadJobTests
+    Implements IClassFixture(Of StandInServer)
+
+    Private ReadOnly mServer As StandInServer
+
+    Public Sub New(server As StandInServer)
+        mServer = server
+        mServer.UseAsLocalDatabase()
+    End Sub
+
+    <Fact>
+    Public Sub EachClinicIsListedWithTheCaseloadAssignedToItByCategory()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO ASSIGNEDCASELOADSS (AGENCYID, SERVICESITEID, TOTALASSIGNEDCASELOAD) VALUES ('010', '011', 300)")
+        helper.ExecuteNonQuery("INSERT INTO STATUSASSIGNEDCASELOADSS (AGENCYID, SERVICESITEID, WICSTATUS, ASSIGNEDCASELOAD) VALUES ('010', '011', 'P', 100)")
+        helper.ExecuteNonQuery("INSERT INTO STATUSASSIGNEDCASELOADSS (AGENCYID, SERVICESITEID, WICSTATUS, ASSIGNEDCASELOAD) VALUES ('010', '011', 'C', 200)")
+
+        Dim clinics = New WIC.Participant.ParticipantManager().GetClinicCaseLoadListItems(String.Empty, String.Empty).Cast(Of ClinicCaseLoadListItem)().ToList()
+
+        Assert.Equal({"000", "011", "012"}, clinics.Select(Function(c) c.ServicesiteId).OrderBy(Function(s) s))
+        Dim central = clinics.Single(Function(c) c.ServicesiteId = "011")
+        Assert.Equal({300, 100, 200, 0}, {central.Totalassignedcaseload, central.Pregnantcaseload, central.Childcaseload, central.Infantcaseload})
+    End Sub
+
+End Class
