@@ -66,4 +66,16 @@ Public Class MasterCalendarJobTests
         Assert.Equal(7, detail.CalendarDates.Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub TheGroupClassCalendarListsTheClassesOfTheClinicsChosenInTheMonths()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO CLASSSCHEDULE (CLASSSCHEDULEID, AGENCYID, SERVICESITEID, APPOINTMENTRESOURCEID, CLASSTYPEID, CLASSDATE, CLASSTIME, DURATION, LANGUAGE, SEATAVAILABLE) VALUES (901, '010', '011', 1, 1, '" & mMonday.AddDays(2).ToString("yyyy-MM-dd") & "', '1000', 30, '3', 10)")
+        Dim start As New Date(mMonday.Year, mMonday.Month, 1)
+
+        Dim classes As New WIC.Calendar.GroupClassCalendarListItems()
+        Call New Translator().fromXML(ServiceInstance.CalendarServices.GetGroupClassCalendarList("010", start, start.AddMonths(1), New Object() {"011"}), CType(classes, BusinessObjectCollection))
+
+        Dim item As WIC.Calendar.GroupClassCalendarListItem = classes.Cast(Of WIC.Calendar.GroupClassCalendarListItem)().Single()
+        Assert.Equal({"1000", "Nurse"}, {item.ClassTime, item.ResourceName})
+    End Sub
+
 End Class
