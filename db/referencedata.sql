@@ -1686,6 +1686,10 @@ INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, Tab
 -- DirectDistribution (001) opens on the choice of its inventory location (frmLocation, 051 InventoryManager
 -- GetInventoryLocations): the state office's store room.
 INSERT OR IGNORE INTO INVENTORYLOCATION (INVENTORYLOCATIONID, LOCATIONID, NAME, LOCATIONISCLINIC) VALUES (1, 1, 'State Office Store Room', 'N');
+-- D1 the food package (grocery) lists the counter finds by household, list id, WIC id or name (001 frmGroceryListSearch,
+-- 048 GroceryListManager.Search): two households' lists of the month from the database's making.
+INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE, AUTHORIZEDREPNAME) SELECT 'H0000101', 'W0000101', 'Rivera', 'Ana', 'M', '50000001', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'Luis Rivera';
+INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE) SELECT 'H0000102', 'W0000102', 'Moss', 'Lee', NULL, '50000002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day');
 -- N2 the breastfeeding items the Central Clinic issues to outreach women (028 frmItem offers the products consigned to
 -- the staff member's location, V_PRODUCTS_CLINIC): a tracked pump with two serial numbers and an untracked kit, consigned
 -- to the clinic's inventory location.
