@@ -1,6 +1,6 @@
 Imports WIC.ServiceAgents
 
-''' <summary>DirectDistribution's reports (D3) as 062's food center report calls the direct-distribution service, on the web services stand-in.</summary>
+''' <summary>DirectDistribution's counter configuration (D1) and reports (D3) as 001's windows and 062's food center report call the direct-distribution service, on the web services stand-in.</summary>
 Public Class DirectDistributionJobTests
     Implements IClassFixture(Of WebServicesStandIn)
 
@@ -25,6 +25,19 @@ Public Class DirectDistributionJobTests
         Dim milk As DataRow = data.Tables("DIRFoodDistributed").Select("ItemDescription = 'Milk, 1 gallon'").Single()
         Assert.Equal({"Central Clinic", "5"}, {milk("ServiceSiteName"), CDec(milk("RedeemedQty")).ToString("0")})
         Assert.Equal(2, data.Tables("DIRFoodDistributed").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TheCountersConfigurationSavedIsReadBack()
+        Dim configuration As New WIC.DirectDistribution.dsSystemConfiguration()
+        configuration.DirectDistributionConfiguration.AddDirectDistributionConfigurationRow(0, "POS1", "Counter", "PC01", "FoodBank", "2.0", "N", "COM1", "9600", "", Now, "", Now, "I")
+
+        ServiceInstance.DirectDistributionServices.SaveSystemConfiguration(configuration.GetXml())
+
+        Dim saved As New WIC.DirectDistribution.dsSystemConfiguration()
+        saved.ReadXml(New IO.StringReader(ServiceInstance.DirectDistributionServices.GetSystemConfiguration()))
+        Dim row = saved.DirectDistributionConfiguration.Rows.Cast(Of WIC.DirectDistribution.dsSystemConfiguration.DirectDistributionConfigurationRow)().Single()
+        Assert.Equal({"Counter", "PC01", "COM1"}, {row.AppName, row.ComputerName, row.ScaleCommPort})
     End Sub
 
 End Class

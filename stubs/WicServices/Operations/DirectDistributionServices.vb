@@ -2,7 +2,7 @@
 ' Operations.DirectDistributionServices: the direct-distribution operations that no manager method serves as the client
 ' calls them, written from their callers (001 DirectDistribution, 062 FoodCenterUPCReportInvoker), on the central
 ' database through 048's classes: the food distributed (DIRFoodDistributionManager, which fills a DataSet given to it)
-' and the counter's system configuration (the rows SystemConfiguration saves).
+' and the counter's system configuration (the rows SystemConfiguration saves, and their saving).
 
 Imports WIC.DirectDistribution
 
@@ -27,6 +27,12 @@ Namespace Global.WicServicesStandIn.Operations
                 DBHelper.DatabaseConnection.Close()
             End Try
             Return data
+        End Function
+
+        ''' <summary>001 frmConfigureSystems: the counter's settings saved (SystemConfiguration inserts a new row, updates one read), read back.</summary>
+        Public Function SaveSystemConfiguration(ByVal dsXML As dsSystemConfiguration) As DataSet
+            Call New SystemConfiguration(dsXML).SaveSystemConfigurationItems()
+            Return GetSystemConfiguration()
         End Function
 
     End Class
