@@ -232,7 +232,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkEBTHouseholdDemo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkEBTHouseholdDemo.Location = New System.Drawing.Point(76, 40)
         Me.lnkEBTHouseholdDemo.Name = "lnkEBTHouseholdDemo"
-        Me.lnkEBTHouseholdDemo.Size = New System.Drawing.Size(222, 16)
+        Me.lnkEBTHouseholdDemo.Size = New System.Drawing.Size(222, 17)
         Me.lnkEBTHouseholdDemo.TabIndex = 1
         Me.lnkEBTHouseholdDemo.TabStop = True
         Me.lnkEBTHouseholdDemo.Text = "EBT Household Demographics"
@@ -339,7 +339,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkIssueChecks.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkIssueChecks.Location = New System.Drawing.Point(360, 160)
         Me.lnkIssueChecks.Name = "lnkIssueChecks"
-        Me.lnkIssueChecks.Size = New System.Drawing.Size(176, 16)
+        Me.lnkIssueChecks.Size = New System.Drawing.Size(176, 17)
         Me.lnkIssueChecks.TabIndex = 12
         Me.lnkIssueChecks.TabStop = True
         Me.lnkIssueChecks.Text = "Issue Benefits"
@@ -349,7 +349,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkCPADeterminedFollowup.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkCPADeterminedFollowup.Location = New System.Drawing.Point(360, 132)
         Me.lnkCPADeterminedFollowup.Name = "lnkCPADeterminedFollowup"
-        Me.lnkCPADeterminedFollowup.Size = New System.Drawing.Size(176, 16)
+        Me.lnkCPADeterminedFollowup.Size = New System.Drawing.Size(176, 17)
         Me.lnkCPADeterminedFollowup.TabIndex = 11
         Me.lnkCPADeterminedFollowup.TabStop = True
         Me.lnkCPADeterminedFollowup.Text = "CPA Determined Follow-up"
@@ -359,7 +359,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkCreateSoapNote.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkCreateSoapNote.Location = New System.Drawing.Point(360, 104)
         Me.lnkCreateSoapNote.Name = "lnkCreateSoapNote"
-        Me.lnkCreateSoapNote.Size = New System.Drawing.Size(176, 16)
+        Me.lnkCreateSoapNote.Size = New System.Drawing.Size(176, 17)
         Me.lnkCreateSoapNote.TabIndex = 10
         Me.lnkCreateSoapNote.TabStop = True
         Me.lnkCreateSoapNote.Text = "Add SOAP Notes"
@@ -369,7 +369,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkFoodPrescription.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkFoodPrescription.Location = New System.Drawing.Point(360, RiskFactorIdWidth)
         Me.lnkFoodPrescription.Name = "lnkFoodPrescription"
-        Me.lnkFoodPrescription.Size = New System.Drawing.Size(176, 16)
+        Me.lnkFoodPrescription.Size = New System.Drawing.Size(176, 17)
         Me.lnkFoodPrescription.TabIndex = 9
         Me.lnkFoodPrescription.TabStop = True
         Me.lnkFoodPrescription.Text = "Food Prescription"
@@ -379,7 +379,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkNutritionEdu.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkNutritionEdu.Location = New System.Drawing.Point(360, 52)
         Me.lnkNutritionEdu.Name = "lnkNutritionEdu"
-        Me.lnkNutritionEdu.Size = New System.Drawing.Size(176, 16)
+        Me.lnkNutritionEdu.Size = New System.Drawing.Size(176, 17)
         Me.lnkNutritionEdu.TabIndex = 8
         Me.lnkNutritionEdu.TabStop = True
         Me.lnkNutritionEdu.Text = "Nutrition Education"
@@ -389,7 +389,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkReferrals.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkReferrals.Location = New System.Drawing.Point(360, 24)
         Me.lnkReferrals.Name = "lnkReferrals"
-        Me.lnkReferrals.Size = New System.Drawing.Size(176, 16)
+        Me.lnkReferrals.Size = New System.Drawing.Size(176, 17)
         Me.lnkReferrals.TabIndex = 7
         Me.lnkReferrals.TabStop = True
         Me.lnkReferrals.Text = "Referrals/Other Programs"
@@ -399,7 +399,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkRiskFactors.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkRiskFactors.Location = New System.Drawing.Point(76, 160)
         Me.lnkRiskFactors.Name = "lnkRiskFactors"
-        Me.lnkRiskFactors.Size = New System.Drawing.Size(176, 16)
+        Me.lnkRiskFactors.Size = New System.Drawing.Size(176, 17)
         Me.lnkRiskFactors.TabIndex = 6
         Me.lnkRiskFactors.TabStop = True
         Me.lnkRiskFactors.Text = "Risk Factors/High Risk"
@@ -409,7 +409,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkVENA.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkVENA.Location = New System.Drawing.Point(76, 132)
         Me.lnkVENA.Name = "lnkVENA"
-        Me.lnkVENA.Size = New System.Drawing.Size(176, 16)
+        Me.lnkVENA.Size = New System.Drawing.Size(176, 17)
         Me.lnkVENA.TabIndex = 5
         Me.lnkVENA.TabStop = True
         Me.lnkVENA.Text = "Nutrition Assessment"
@@ -419,7 +419,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkImmunizations.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkImmunizations.Location = New System.Drawing.Point(76, 104)
         Me.lnkImmunizations.Name = "lnkImmunizations"
-        Me.lnkImmunizations.Size = New System.Drawing.Size(176, 16)
+        Me.lnkImmunizations.Size = New System.Drawing.Size(176, 17)
         Me.lnkImmunizations.TabIndex = 4
         Me.lnkImmunizations.TabStop = True
         Me.lnkImmunizations.Text = "Immunizations"
@@ -429,7 +429,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkHWB.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkHWB.Location = New System.Drawing.Point(76, RiskFactorIdWidth)
         Me.lnkHWB.Name = "lnkHWB"
-        Me.lnkHWB.Size = New System.Drawing.Size(176, 16)
+        Me.lnkHWB.Size = New System.Drawing.Size(176, 17)
         Me.lnkHWB.TabIndex = 3
         Me.lnkHWB.TabStop = True
         Me.lnkHWB.Text = "Height, Weight, and Blood"
@@ -439,7 +439,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkHealthInformation.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkHealthInformation.Location = New System.Drawing.Point(76, 52)
         Me.lnkHealthInformation.Name = "lnkHealthInformation"
-        Me.lnkHealthInformation.Size = New System.Drawing.Size(176, 16)
+        Me.lnkHealthInformation.Size = New System.Drawing.Size(176, 17)
         Me.lnkHealthInformation.TabIndex = 2
         Me.lnkHealthInformation.TabStop = True
         Me.lnkHealthInformation.Text = "Health Information"
@@ -449,7 +449,7 @@ Partial Public Class frmCertificationGuidedScript
         Me.lnkDemographic.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkDemographic.Location = New System.Drawing.Point(76, 24)
         Me.lnkDemographic.Name = "lnkDemographic"
-        Me.lnkDemographic.Size = New System.Drawing.Size(176, 16)
+        Me.lnkDemographic.Size = New System.Drawing.Size(176, 17)
         Me.lnkDemographic.TabIndex = 0
         Me.lnkDemographic.TabStop = True
         Me.lnkDemographic.Text = "Demographics"

@@ -196,7 +196,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkEBTHouseholdDemo.LinkColor = System.Drawing.Color.Black
         Me.lnkEBTHouseholdDemo.Location = New System.Drawing.Point(76, 40)
         Me.lnkEBTHouseholdDemo.Name = "lnkEBTHouseholdDemo"
-        Me.lnkEBTHouseholdDemo.Size = New System.Drawing.Size(222, 16)
+        Me.lnkEBTHouseholdDemo.Size = New System.Drawing.Size(222, 17)
         Me.lnkEBTHouseholdDemo.TabIndex = 1
         Me.lnkEBTHouseholdDemo.TabStop = True
         Me.lnkEBTHouseholdDemo.Text = "EBT Household Demographics"
@@ -296,7 +296,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkCPADeterminedFollowup.LinkColor = System.Drawing.Color.Black
         Me.lnkCPADeterminedFollowup.Location = New System.Drawing.Point(360, 132)
         Me.lnkCPADeterminedFollowup.Name = "lnkCPADeterminedFollowup"
-        Me.lnkCPADeterminedFollowup.Size = New System.Drawing.Size(176, 16)
+        Me.lnkCPADeterminedFollowup.Size = New System.Drawing.Size(176, 17)
         Me.lnkCPADeterminedFollowup.TabIndex = 11
         Me.lnkCPADeterminedFollowup.TabStop = True
         Me.lnkCPADeterminedFollowup.Text = "CPA Determined Follow-up"
@@ -307,7 +307,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkCreateSoapNote.LinkColor = System.Drawing.Color.Black
         Me.lnkCreateSoapNote.Location = New System.Drawing.Point(360, 104)
         Me.lnkCreateSoapNote.Name = "lnkCreateSoapNote"
-        Me.lnkCreateSoapNote.Size = New System.Drawing.Size(176, 16)
+        Me.lnkCreateSoapNote.Size = New System.Drawing.Size(176, 17)
         Me.lnkCreateSoapNote.TabIndex = 10
         Me.lnkCreateSoapNote.TabStop = True
         Me.lnkCreateSoapNote.Text = "Add SOAP Notes"
@@ -318,7 +318,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkFoodPrescription.LinkColor = System.Drawing.Color.Black
         Me.lnkFoodPrescription.Location = New System.Drawing.Point(360, RiskFactorIdWidth)
         Me.lnkFoodPrescription.Name = "lnkFoodPrescription"
-        Me.lnkFoodPrescription.Size = New System.Drawing.Size(176, 16)
+        Me.lnkFoodPrescription.Size = New System.Drawing.Size(176, 17)
         Me.lnkFoodPrescription.TabIndex = 9
         Me.lnkFoodPrescription.TabStop = True
         Me.lnkFoodPrescription.Text = "Food Prescription"
@@ -329,7 +329,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkNutritionEdu.LinkColor = System.Drawing.Color.Black
         Me.lnkNutritionEdu.Location = New System.Drawing.Point(360, 52)
         Me.lnkNutritionEdu.Name = "lnkNutritionEdu"
-        Me.lnkNutritionEdu.Size = New System.Drawing.Size(176, 16)
+        Me.lnkNutritionEdu.Size = New System.Drawing.Size(176, 17)
         Me.lnkNutritionEdu.TabIndex = 8
         Me.lnkNutritionEdu.TabStop = True
         Me.lnkNutritionEdu.Text = "Nutrition Education"
@@ -340,7 +340,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkReferrals.LinkColor = System.Drawing.Color.Black
         Me.lnkReferrals.Location = New System.Drawing.Point(360, 24)
         Me.lnkReferrals.Name = "lnkReferrals"
-        Me.lnkReferrals.Size = New System.Drawing.Size(176, 16)
+        Me.lnkReferrals.Size = New System.Drawing.Size(176, 17)
         Me.lnkReferrals.TabIndex = 7
         Me.lnkReferrals.TabStop = True
         Me.lnkReferrals.Text = "Referrals/Other Programs"
@@ -351,7 +351,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkRiskFactors.LinkColor = System.Drawing.Color.Black
         Me.lnkRiskFactors.Location = New System.Drawing.Point(76, 160)
         Me.lnkRiskFactors.Name = "lnkRiskFactors"
-        Me.lnkRiskFactors.Size = New System.Drawing.Size(176, 16)
+        Me.lnkRiskFactors.Size = New System.Drawing.Size(176, 17)
         Me.lnkRiskFactors.TabIndex = 6
         Me.lnkRiskFactors.TabStop = True
         Me.lnkRiskFactors.Text = "Risk Factors/High Risk"
@@ -362,7 +362,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkVENA.LinkColor = System.Drawing.Color.Black
         Me.lnkVENA.Location = New System.Drawing.Point(76, 132)
         Me.lnkVENA.Name = "lnkVENA"
-        Me.lnkVENA.Size = New System.Drawing.Size(176, 16)
+        Me.lnkVENA.Size = New System.Drawing.Size(176, 17)
         Me.lnkVENA.TabIndex = 5
         Me.lnkVENA.TabStop = True
         Me.lnkVENA.Text = "Nutrition Assessment"
@@ -373,7 +373,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkImmunizations.LinkColor = System.Drawing.Color.Black
         Me.lnkImmunizations.Location = New System.Drawing.Point(76, 104)
         Me.lnkImmunizations.Name = "lnkImmunizations"
-        Me.lnkImmunizations.Size = New System.Drawing.Size(176, 16)
+        Me.lnkImmunizations.Size = New System.Drawing.Size(176, 17)
         Me.lnkImmunizations.TabIndex = 4
         Me.lnkImmunizations.TabStop = True
         Me.lnkImmunizations.Text = "Immunizations"
@@ -384,7 +384,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkHWB.LinkColor = System.Drawing.Color.Black
         Me.lnkHWB.Location = New System.Drawing.Point(76, RiskFactorIdWidth)
         Me.lnkHWB.Name = "lnkHWB"
-        Me.lnkHWB.Size = New System.Drawing.Size(176, 16)
+        Me.lnkHWB.Size = New System.Drawing.Size(176, 17)
         Me.lnkHWB.TabIndex = 3
         Me.lnkHWB.TabStop = True
         Me.lnkHWB.Text = "Height, Weight, and Blood"
@@ -395,7 +395,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkHealthInformation.LinkColor = System.Drawing.Color.Black
         Me.lnkHealthInformation.Location = New System.Drawing.Point(76, 52)
         Me.lnkHealthInformation.Name = "lnkHealthInformation"
-        Me.lnkHealthInformation.Size = New System.Drawing.Size(176, 16)
+        Me.lnkHealthInformation.Size = New System.Drawing.Size(176, 17)
         Me.lnkHealthInformation.TabIndex = 2
         Me.lnkHealthInformation.TabStop = True
         Me.lnkHealthInformation.Text = "Health Information"
@@ -406,7 +406,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Me.lnkDemographic.LinkColor = System.Drawing.Color.Black
         Me.lnkDemographic.Location = New System.Drawing.Point(76, 24)
         Me.lnkDemographic.Name = "lnkDemographic"
-        Me.lnkDemographic.Size = New System.Drawing.Size(176, 16)
+        Me.lnkDemographic.Size = New System.Drawing.Size(176, 17)
         Me.lnkDemographic.TabIndex = 0
         Me.lnkDemographic.TabStop = True
         Me.lnkDemographic.Text = "Demographics"

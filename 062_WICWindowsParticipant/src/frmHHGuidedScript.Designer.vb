@@ -87,7 +87,7 @@ Partial Class frmHHGuidedScript
         Me.lnkReviewNewHH.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkReviewNewHH.Location = New System.Drawing.Point(76, 139)
         Me.lnkReviewNewHH.Name = "lnkReviewNewHH"
-        Me.lnkReviewNewHH.Size = New System.Drawing.Size(412, 16)
+        Me.lnkReviewNewHH.Size = New System.Drawing.Size(412, 17)
         Me.lnkReviewNewHH.TabIndex = 3
         Me.lnkReviewNewHH.TabStop = True
         Me.lnkReviewNewHH.Text = "Review New EBT Household Demographics"
@@ -105,7 +105,7 @@ Partial Class frmHHGuidedScript
         Me.lnkRemoveCurrentBenefits.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkRemoveCurrentBenefits.Location = New System.Drawing.Point(76, 63)
         Me.lnkRemoveCurrentBenefits.Name = "lnkRemoveCurrentBenefits"
-        Me.lnkRemoveCurrentBenefits.Size = New System.Drawing.Size(412, 16)
+        Me.lnkRemoveCurrentBenefits.Size = New System.Drawing.Size(412, 17)
         Me.lnkRemoveCurrentBenefits.TabIndex = 1
         Me.lnkRemoveCurrentBenefits.TabStop = True
         Me.lnkRemoveCurrentBenefits.Text = "Remove Current Benefits"
@@ -139,7 +139,7 @@ Partial Class frmHHGuidedScript
         Me.lnkAddBenefitsNewHH.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkAddBenefitsNewHH.Location = New System.Drawing.Point(76, 177)
         Me.lnkAddBenefitsNewHH.Name = "lnkAddBenefitsNewHH"
-        Me.lnkAddBenefitsNewHH.Size = New System.Drawing.Size(412, 16)
+        Me.lnkAddBenefitsNewHH.Size = New System.Drawing.Size(412, 17)
         Me.lnkAddBenefitsNewHH.TabIndex = 4
         Me.lnkAddBenefitsNewHH.TabStop = True
         Me.lnkAddBenefitsNewHH.Text = "Add Benefits to New Household"
@@ -149,7 +149,7 @@ Partial Class frmHHGuidedScript
         Me.lnkRemoveAuthRepCards.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkRemoveAuthRepCards.Location = New System.Drawing.Point(76, 101)
         Me.lnkRemoveAuthRepCards.Name = "lnkRemoveAuthRepCards"
-        Me.lnkRemoveAuthRepCards.Size = New System.Drawing.Size(412, 16)
+        Me.lnkRemoveAuthRepCards.Size = New System.Drawing.Size(412, 17)
         Me.lnkRemoveAuthRepCards.TabIndex = 2
         Me.lnkRemoveAuthRepCards.TabStop = True
         Me.lnkRemoveAuthRepCards.Text = "Remove Cards"
@@ -159,7 +159,7 @@ Partial Class frmHHGuidedScript
         Me.lnkDetermineNewHH.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkDetermineNewHH.Location = New System.Drawing.Point(76, 24)
         Me.lnkDetermineNewHH.Name = "lnkDetermineNewHH"
-        Me.lnkDetermineNewHH.Size = New System.Drawing.Size(412, 16)
+        Me.lnkDetermineNewHH.Size = New System.Drawing.Size(412, 17)
         Me.lnkDetermineNewHH.TabIndex = 0
         Me.lnkDetermineNewHH.TabStop = True
         Me.lnkDetermineNewHH.Text = "Determine New Household"
