@@ -7233,41 +7233,32 @@ CREATE TABLE V_HouseholdAddressLabels (
     Telephone varchar(10) NULL
 );
 
--- V_HOUSEHOLDMEMBERS (a view in the product; a table here): Mapping/HouseHoldMemberItemMapping.vb
-CREATE TABLE V_HOUSEHOLDMEMBERS (
-    HOUSEHOLDID varchar(255) NULL,
-    STATEWICID varchar(255) NOT NULL,
-    NAME varchar(255) NULL,
-    WICSTATUS varchar(255) NULL,
-    WICSTATUSCODE varchar(255) NULL,
-    CLINICID varchar(255) NULL,
-    AGENCYID varchar(255) NULL,
-    CERTSTARTDATE datetime NULL,
-    CERTEFFECTIVEDATE datetime NULL,
-    CERTENDDATE datetime NULL,
-    CERTTERMDATE datetime NULL,
-    CERTINELIGIBLEDATE datetime NULL,
-    DATEOFBIRTH datetime NULL,
-    WEEKSGESTATION int NULL,
-    INSURANCETYPE varchar(255) NULL,
-    MEDICALHOMEID int NULL,
-    LANGUAGE1 varchar(255) NULL,
-    MARITALSTATUS varchar(255) NULL,
-    EDUCATIONLEVEL varchar(255) NULL,
-    AUTHORIZEDREPRESENTATIVE varchar(255) NULL,
-    PROXY1 varchar(255) NULL,
-    PROXY2 varchar(255) NULL,
-    AUTHREPLASTNAME varchar(255) NULL,
-    AUTHREPFIRSTNAME varchar(255) NULL,
-    AUTHREPMIDDLEINITIAL varchar(255) NULL,
-    ALTAUTHREPLASTNAME varchar(255) NULL,
-    ALTAUTHREPFIRSTNAME varchar(255) NULL,
-    ALTAUTHREPMIDDLEINITIAL varchar(255) NULL,
-    PROXYLASTNAME varchar(255) NULL,
-    PROXYFIRSTNAME varchar(255) NULL,
-    PROXYMIDDLEINITIAL varchar(255) NULL,
-    PRIMARY KEY (STATEWICID)
-);
+-- V_HOUSEHOLDMEMBERS: Mapping/HouseHoldMemberItemMapping.vb (055 ParticipantManager.GetOtherHouseHoldMembers: the
+-- guided scripts' Work with Another Household Member after certifying, frmSelectOtherMember, the income screening's
+-- copy to the household, scanned documents). In the product a view: each member with the household's authorized
+-- representative, the WIC category as its description (WICSTATUS) and code, the clinic, and the dates of the
+-- member's latest certification (the pending one while it is being made, else the current one; none for a member
+-- never certified); a pregnant woman's weeks of gestation from the last menstrual period of her latest pregnancy.
+-- The schema has no member marital status, education level, authorized-representative flag or proxies.
+CREATE VIEW V_HOUSEHOLDMEMBERS AS
+SELECT m.HOUSEHOLDID, m.STATEWICID,
+       COALESCE(m.FIRSTNAME, '') + ' ' + COALESCE(m.LASTNAME, '') AS NAME,
+       COALESCE(ws.Description, m.WICSTATUS) AS WICSTATUS, m.WICSTATUS AS WICSTATUSCODE,
+       m.SERVICESITEID AS CLINICID, m.AGENCYID, c.CERTSTARTDATE, c.CERTEFFECTIVEDATE, c.CERTENDDATE, c.CERTTERMDATE,
+       c.CERTINELIGIBLEDATE, m.DATEOFBIRTH,
+       (SELECT CAST((julianday('now') - julianday(p.LMPSTART)) / 7 AS int) FROM PREGNANCY p
+        WHERE p.STATEWICID = m.STATEWICID ORDER BY p.PREGRCDDATE DESC LIMIT 1) AS WEEKSGESTATION,
+       m.INSURANCETYPE, m.MEDICALHOMEID, h.LANGUAGE1, CAST(NULL AS varchar(1)) AS MARITALSTATUS,
+       CAST(NULL AS varchar(1)) AS EDUCATIONLEVEL, CAST(NULL AS varchar(1)) AS AUTHORIZEDREPRESENTATIVE,
+       CAST(NULL AS varchar(1)) AS PROXY1, CAST(NULL AS varchar(1)) AS PROXY2,
+       h.AUTHREPLASTNAME, h.AUTHREPFIRSTNAME, h.AUTHREPMIDDLEINITIAL, h.ALTREP1LASTNAME AS ALTAUTHREPLASTNAME,
+       h.ALTREP1FIRSTNAME AS ALTAUTHREPFIRSTNAME, h.ALTREP1MIDDLEINITIAL AS ALTAUTHREPMIDDLEINITIAL,
+       CAST(NULL AS varchar(1)) AS PROXYLASTNAME, CAST(NULL AS varchar(1)) AS PROXYFIRSTNAME,
+       CAST(NULL AS varchar(1)) AS PROXYMIDDLEINITIAL
+FROM MEMBER m
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN CERTCONTACT c ON c.CERTIFICATIONID = CASE WHEN m.PENDINGCERTIFICATIONID > 0 THEN m.PENDINGCERTIFICATIONID ELSE m.CERTIFICATIONID END
+LEFT JOIN WICSTATUS ws ON ws.WICSTATUS = m.WICSTATUS;
 
 -- V_HOWHEARD (a view in the product; a table here): Mapping/Mappings.2.vb
 CREATE TABLE V_HOWHEARD (
