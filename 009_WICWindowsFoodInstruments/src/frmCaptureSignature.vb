@@ -171,6 +171,10 @@ Public Class frmCaptureSignature
                     End If
                 End If
                 tvChecks.ExpandAll()
+            ElseIf Not String.IsNullOrEmpty(mParticipantName) Then
+                ' The certification's rights and responsibilities signature: the participant certified.
+                tvChecks.Nodes.Add(RootNodeText).Nodes.Add(mParticipantName & " " & mStateWicId)
+                tvChecks.ExpandAll()
             End If
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
@@ -269,6 +273,13 @@ Public Class frmCaptureSignature
                     .SignatureData = mSDC.SignatureData
                     .SignedDttm = Now
                 End With
+                If FoodInstrumentIssuanceList Is Nothing Then
+                    ' The rights and responsibilities signature is kept with the certification.
+                    Dim rightsSignature As New Participant.Signature
+                    rightsSignature.ESignature = sig.SignatureData
+                    rightsSignature.SignedDateTime = sig.SignedDttm
+                    ServiceAgents.Instance.ParticipantServicesAgent.SaveRightsSignature(CInt(mCertificationId), rightsSignature)
+                Else
                 ' save a signature record for each FoodInstrumentSetId
                 For Each issuance As FoodInstrumentIssuance In FoodInstrumentIssuanceList
                     For Each fSet As FoodInstrumentSet In issuance.FoodInstrumentSets
@@ -277,6 +288,7 @@ Public Class frmCaptureSignature
                         sig = ServiceAgents.Instance.FoodInstrumentServiceAgent.SaveFoodInstrumentSignature(fSet.FoodInstrumentSetID, sig)
                     Next
                 Next
+                End If
 
                 ResetUserInterface()
                 If Not mSDC Is Nothing Then
