@@ -15,25 +15,25 @@ Public Class MidCertificationAndHouseholdJobTests
         MyBase.New(server)
     End Sub
 
-    ''' <summary>A child certified from five months ago with her assessment (id 900) due next month, as uspCreateMidCertificationRecord makes it.</summary>
-    Private Sub AddCertifiedChildWithAssessment(householdId As String, wicId As String)
+    ''' <summary>A child certified from five months ago (certification and assessment id) with her assessment due next month, as uspCreateMidCertificationRecord makes it.</summary>
+    Private Sub AddCertifiedChildWithAssessment(householdId As String, wicId As String, id As Integer)
         Dim certStart As Date = Today.AddMonths(-5)
         AddHousehold(householdId)
-        AddMember(wicId, householdId, "Cody", Today.AddYears(-3), "C", 900, certStart.AddMonths(12))
-        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, AGENCYID, SERVICESITEID, CERTWICSTATUS, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (900, '{0}', '{1:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '{2:yyyy-MM-dd}', '3', '010', '011', 'C', 'setup', '{1:yyyy-MM-dd}', 'N')", wicId, certStart, certStart.AddMonths(12))
-        Exec("INSERT INTO MIDCERTIFICATION (MidCertificationID, CertificationID, DueDate, CreateUserID, CreateDTTM) VALUES (900, 900, '{0:yyyy-MM-dd}', 'setup', '{1:yyyy-MM-dd}')", certStart.AddMonths(6), certStart)
+        AddMember(wicId, householdId, "Cody", Today.AddYears(-3), "C", id, certStart.AddMonths(12))
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, AGENCYID, SERVICESITEID, CERTWICSTATUS, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES ({3}, '{0}', '{1:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '{2:yyyy-MM-dd}', '3', '010', '011', 'C', 'setup', '{1:yyyy-MM-dd}', 'N')", wicId, certStart, certStart.AddMonths(12), id)
+        Exec("INSERT INTO MIDCERTIFICATION (MidCertificationID, CertificationID, DueDate, CreateUserID, CreateDTTM) VALUES ({2}, {2}, '{0:yyyy-MM-dd}', 'setup', '{1:yyyy-MM-dd}')", certStart.AddMonths(6), certStart, id)
         For stepId As Integer = 1 To 15
-            Exec("INSERT INTO CertHistory (CertHistoryID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM) VALUES ({0}, 900, '{1}', 'N', 'setup', '{2:yyyy-MM-dd}')", 9000 + stepId, stepId, certStart)
+            Exec("INSERT INTO CertHistory (CertHistoryID, MidCertificationID, CertStepID, StepAcknowledged, CreateUserId, CreateDTTM) VALUES ({0}, {3}, '{1}', 'N', 'setup', '{2:yyyy-MM-dd}')", id * 100 + stepId, stepId, certStart, id)
         Next
     End Sub
 
     <Fact>
     Public Sub AnAssessmentStartedAndRemovedLosesItsStepsAndOneStartedAgainIsCompleted()
-        AddCertifiedChildWithAssessment("10000001", "20000001")
+        AddCertifiedChildWithAssessment("10000001", "20000001", 900)
         Dim agent = Instance.ParticipantServicesAgent()
 
         agent.UpdateMidCertificationAssessment(900, MidCertificationUpdateMode.StartDate, "clinic1", Now.ToString)
-        Exec("UPDATE CertHistory SET StepAcknowledged = 'Y' WHERE CertHistoryID = 9001")   ' the Demographics step done
+        Exec("UPDATE CertHistory SET StepAcknowledged = 'Y' WHERE CertHistoryID = 90001")   ' the Demographics step done
         Assert.Equal(Today, agent.GetParticipant("20000001").MidCertificationAssessment.StartDate.Date)
         Assert.True(agent.GetCertHistoryControl(900, WIC.Common.Enums.CGSMode.MidCertificationAssessment).IsDemographicsEntered)
 
@@ -50,7 +50,7 @@ Public Class MidCertificationAndHouseholdJobTests
 
     <Fact>
     Public Sub TheOtherMembersAreOfferedWithTheirCertificationsDates()
-        AddCertifiedChildWithAssessment("10000011", "20000011")
+        AddCertifiedChildWithAssessment("10000011", "20000011", 910)
         AddMember("20000012", "10000011", "Dana", Today.AddYears(-2), "C")
         AddMember("20000013", "10000011", "Ann", Today.AddYears(-30), "P")
 
