@@ -11581,6 +11581,52 @@ CREATE TABLE BatchIssue (
     ModifyDttm datetime NULL
 );
 
+-- BatchIssueResolution: the members the Batch Issue Resolution window lists (030 frmBatchIssueResolution through
+-- uspGetParticipantsForBatch), one row a member as 009 BenefitValidatorSp.UpdateBatchIssueResolution writes it after
+-- a certification, an issue or a batch (uspDeleteParticipantForBatch, then uspUpdateParticipantForBatch for each row of
+-- ds_uspGetParticipantsForBatch): its name, category and dates, Ready (A all benefits, S some, N none), the issues the
+-- validator found and the benefit periods it would issue.
+CREATE TABLE BatchIssueResolution (
+    STATEWICID varchar(8) NOT NULL,
+    HOUSEHOLDID varchar(8) NOT NULL,
+    LASTNAME varchar(25) NULL,
+    FIRSTNAME varchar(20) NULL,
+    MIDDLEINITIAL varchar(1) NULL,
+    CITY varchar(30) NULL,
+    CLINIC varchar(200) NULL,
+    DOB datetime NULL,
+    LASTLDTU datetime NULL,
+    CATEGORY varchar(1) NULL,
+    CERTENDDATE datetime NULL,
+    MIDCERTDUEDATE datetime NULL,
+    ISSUANCEFREQUENCY varchar(1) NULL,
+    LASTNUTEDU datetime NULL,
+    LASTANTHROP datetime NULL,
+    LASTBLOODWORK datetime NULL,
+    READY varchar(5) NULL,
+    ISSUES varchar(8000) NULL,
+    CERTSTARTDATE datetime NULL,
+    CLINICID varchar(3) NULL,
+    AGENCYID varchar(3) NULL,
+    CERTTERMREASON varchar(1) NULL,
+    ISTERMED varchar(1) NULL,
+    ISSUES2 varchar(8000) NULL,
+    ISBATCH varchar(1) NULL,
+    ISSELECTED varchar(5) NULL,
+    CERTIFICATIONID int NULL,
+    PFDTU1 varchar(10) NULL,
+    FDTU1 varchar(10) NULL,
+    LDTU1 varchar(10) NULL,
+    FDTU2 varchar(10) NULL,
+    LDTU2 varchar(10) NULL,
+    FDTU3 varchar(10) NULL,
+    LDTU3 varchar(10) NULL,
+    FDTU4 varchar(10) NULL,
+    LDTU4 varchar(10) NULL,
+    SUGGESTEDCUTTOFFDATE varchar(10) NULL,
+    PRIMARY KEY (STATEWICID)
+);
+
 -- ======== ReportGenerator (023): the SQL Server catalogue that 022 SystemManager.GetTables / GetTableFields read
 -- sysobjects: each table (xtype 'U') and view ('V'), its id its name; syscolumns: each column of the tables, its type name
 -- (xtype, the name systypes gives it), its length (the n of varchar(n), else the type's size), precision and scale.

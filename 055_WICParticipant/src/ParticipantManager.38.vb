@@ -154,7 +154,7 @@ Partial Public Class ParticipantManager
           drData.NextResult() 'To get PostPartumInfants
 
           While drData.Read()
-            Dim PostPartumInfant As New PostPartumInfant
+            Dim PostPartumInfant As New WIC.FoodInstruments.PostPartumInfant
             DBHelper.Load(drData, PostPartumInfant)
             Dim WicId As String = drData("MomsStateWicId")
             If Not MIs.ContainsKey(WicId) Then
@@ -220,7 +220,7 @@ Partial Public Class ParticipantManager
           drData.NextResult() ' To get EducationContacts
           While drData.Read()
             ' Load the education contacts in the member issuance entitys
-            Dim ec As New EducationContact
+            Dim ec As New WIC.FoodInstruments.EducationContact
             DBHelper.Load(drData, ec)
             ' There is no key check here, so a contact for an unloaded member raises
             ' KeyNotFoundException from the indexer.
@@ -231,7 +231,7 @@ Partial Public Class ParticipantManager
 
           While drData.Read()
             ' Load the certifications in the member issuance entity
-            Dim cert As New Certification
+            Dim cert As New WIC.FoodInstruments.Certification
             DBHelper.Load(drData, cert)
             ' As with contacts, an unmatched StateWicId raises KeyNotFoundException.
             MIs(cert.StateWicId).Certifications.Add(cert)

@@ -68,4 +68,28 @@ Public Class BatchIssueJobTests
         Assert.Equal("Printed in error", voided("VoidReasonDesc"))
     End Sub
 
+    ''' <summary>
+    ''' P12 Batch Issue Resolution: a certified member's household worked out by the benefit validator as a
+    ''' certification or an issue ends (009 BenefitValidatorSp.UpdateBatchIssueResolution over
+    ''' uspGetParticipantsForBatchPreprocess) is listed by the window's search (uspGetParticipantsForBatch).
+    ''' </summary>
+    <Fact>
+    Public Sub ACertifiedMembersHouseholdWorkedOutByTheValidatorIsListedForBatchIssue()
+        Dim firstOfMonth As New Date(Today.Year, Today.Month, 1)
+        AddHousehold("10000003")
+        AddMember("20000003", "10000003", "Cara", Today.AddYears(-30), "P", 3, firstOfMonth.AddMonths(6).AddDays(-1))
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, PREGNANCYID, AGENCYID, SERVICESITEID, CERTWICSTATUS, PHYSICALLYPRESENT, HIGHRISK, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (3, '20000003', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '1', 3, '010', '011', 'P', 'Y', 'N', 'setup', '{0:yyyy-MM-dd}', 'N')", firstOfMonth, firstOfMonth.AddMonths(6).AddDays(-1))
+        Exec("INSERT INTO PREGNANCY (PREGNANCYID, STATEWICID, PREGRCDDATE, INFODATE, LMPSTART, EXPDELIVDATE, EXPECTMULTIPLEBIRTHS, BFAMTDURINGPREG, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (3, '20000003', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '{2:yyyy-MM-dd}', 'N', '4', 'setup', '{0:yyyy-MM-dd}', 'N')", firstOfMonth, Today.AddMonths(-4), Today.AddMonths(5))
+        Exec("INSERT INTO FOODPRESCRIPTION (STATEWICID, PRESCRIPTIONDATE, WICSTATUS, FOODPRESCRIPTIONTYPEID, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ('20000003', '{0:yyyy-MM-dd}', 'P', 1, 'N', 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
+        Exec("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('20000003', '{0:yyyy-MM-dd}', 101, 4, 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
+
+        Call New WIC.Windows.FoodInstruments.BenefitValidatorSp().UpdateBatchIssueResolution("010", "011", "10000003")
+        Dim listed = Instance.ParticipantServicesAgent().GetParticipantsForBatch("010", "011", Today.AddDays(30), 0, 100, "", "clinic1", 3, "", Today, "", "").MainDataSet.dtGetParticipantsForBatch
+
+        Dim row = listed.FindByStateWicId("20000003")
+        Assert.Equal("10000003", row.HouseHoldId)
+        Assert.Equal("P", row.Category)
+        Assert.Equal("A", row.Ready)
+    End Sub
+
 End Class
