@@ -42,7 +42,7 @@ Public Class frmClinicToDownload
 
     Private ReadOnly Property SelectedClinicID() As String
         Get
-            Return FixNullString(cboSelectedClinic.SelectedValue)
+            Return Convert.ToString(cboSelectedClinic.SelectedValue)
         End Get
     End Property
 

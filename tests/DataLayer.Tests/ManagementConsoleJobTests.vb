@@ -1,3 +1,5 @@
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports WIC.ServiceAgents
 
 ''' <summary>The management console's jobs (WicMgmtConsole) through the web services, as the state office works.</summary>
@@ -60,21 +62,26 @@ Public Class ManagementConsoleJobTests
     End Sub
 
     <Fact>
-    Public Sub AClinicTakenAlongWithADownloadableClinicIsListedAndSaved()
-        ' As frmClinicToDownload lists the downloadable clinics, links another one to the first and reads it back.
-        Dim agent As New DataSyncServicesMIMETOAgent(True)
-        Dim clinics As DataTable = agent.MIMETO_ClinicsGetGeneralList(True)
-        Assert.True(clinics.Rows.Count >= 2)
-        Dim selected As String = clinics.Rows(0)("MIMETOClinicID").ToString()
-        Dim other As String = clinics.Rows(1)("MIMETOClinicID").ToString()
+    Public Sub TheClinicToDownloadTreeShowsTheOtherClinicsAndChecksTheOneTakenAlong()
+        ' As frmClinicToDownload lists the downloadable clinics, shows the others under the first and checks a linked one.
+        Dim form As New WicMgmtConsole.frmClinicToDownload()
+        Dim member As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim combo As ComboBox = CType(form.GetType().GetProperty("cboSelectedClinic", member).GetValue(form), ComboBox)
+        Dim tree As TreeView = CType(form.GetType().GetProperty("tvAgenciesAndClinics", member).GetValue(form), TreeView)
+        form.GetType().GetMethod("LoadSelectedClinics", member).Invoke(form, Nothing)
+        combo.SelectedIndex = 0
+        Dim clinics As List(Of TreeNode) = tree.Nodes(0).Nodes.Cast(Of TreeNode)().SelectMany(Function(agency) agency.Nodes.Cast(Of TreeNode)()).ToList()
+        Assert.Equal(combo.Items.Count - 1, clinics.Count)
+
         Dim links As New DataTable("MIMETO_SkeletonsForSelectedClinic")
         links.Columns.Add("SelectedClinicID", GetType(String))
         links.Columns.Add("SkeletonClinicID", GetType(String))
-        links.Rows.Add(selected, other)
+        links.Rows.Add(combo.SelectedValue.ToString(), clinics(0).Tag)
+        Call New DataSyncServicesMIMETOAgent(True).MIMETO_SkeletonsForSelectedClinicInsert(links)
+        combo.SelectedIndex = -1
+        combo.SelectedIndex = 0
 
-        agent.MIMETO_SkeletonsForSelectedClinicInsert(links)
-
-        Assert.True(agent.MIMETO_SkeletonsForSelectedClinicGetBySelectedClinicID(selected).IsSkeletonForASelectedClinic(selected, other))
+        Assert.True(tree.Nodes(0).Nodes(0).Nodes(0).Checked)
     End Sub
 
     <Fact>
