@@ -58,6 +58,7 @@ Public Class Wholesaler
 #Region "Initialize "
 
     Protected Overrides Sub InitObject()
+        MyBase.InitObject()
         ' FieldMappings is assigned before FieldValues.Load because Load takes it as its argument.
         FieldMappings = WholesalerMapping.GetMappings()
         FieldValues.Load(FieldMappings)

@@ -20,4 +20,19 @@ Public Class ReferenceUtilityJobTests
         Assert.Contains(topics.Cast(Of WIC.Participant.EducationTopic)(), Function(topic) topic.Description = "Breastfeeding basics")
     End Sub
 
+    <Fact>
+    Public Sub AWholesalerAddedWithItsNameAndAddressIsSavedAsAGroceryWholesaler()
+        ' As the wholesaler window's Add saves one (U5): the fields it leaves empty are blank, the grocery kind is stored.
+        Dim wholesaler As New WIC.Vendor.Wholesaler()
+        wholesaler.Name = "VALLEY FOODS SUPPLY"
+        wholesaler.Address1 = "100 MAIN ST"
+        wholesaler.City = "SPRINGFIELD"
+        wholesaler.Telephone = "2175551234"
+
+        Dim saved As WIC.Vendor.Wholesaler = New WIC.Vendor.VendorManager().SaveWholesaler(wholesaler, False, True, False, False)
+
+        Dim kinds As DataTable = New WIC.Vendor.VendorManager().GetWholesalerTypesForWholesaler(saved.WholesalerId).Tables(0)
+        Assert.Equal(1, CInt(kinds.Rows.Cast(Of DataRow)().Single()("WholesalerType")))
+    End Sub
+
 End Class
