@@ -323,6 +323,29 @@ Partial Public Class frmRemoteMachineMIMETO
     Private Sub dgvMACAddresses_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvMACAddresses.DataError
         mTS.TraceEvent(TraceEventType.Verbose, 0, e.Exception.Message)
     End Sub
+    ''' <summary>
+    ''' The Approved column shows each code's description, its editor opens on the row's code and a description chosen is
+    ''' kept as its code (Mono's combo column keeps the text chosen and looks no item up by its ValueMember).
+    ''' </summary>
+    Private Function ApprovedCodeItem(ByVal value As Object, ByVal byDescription As Boolean) As blitemApprovedCode
+        For Each item As blitemApprovedCode In mblDropdownItems
+            If Object.Equals(value, If(byDescription, item.Description, item.Approved)) Then Return item
+        Next
+        Return Nothing
+    End Function
+    Private Sub dgvMACAddresses_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles dgvMACAddresses.CellFormatting
+        If e.RowIndex < 0 OrElse dgvMACAddresses.Columns(e.ColumnIndex).Name <> "Approved" OrElse ApprovedCodeItem(e.Value, False) Is Nothing Then Exit Sub
+        e.Value = ApprovedCodeItem(e.Value, False).Description
+        e.FormattingApplied = True
+    End Sub
+    Private Sub dgvMACAddresses_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgvMACAddresses.EditingControlShowing
+        If TypeOf e.Control Is ComboBox Then CType(e.Control, ComboBox).SelectedValue = dgvMACAddresses.CurrentCell.Value
+    End Sub
+    Private Sub dgvMACAddresses_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvMACAddresses.CellValueChanged
+        If e.RowIndex < 0 OrElse dgvMACAddresses.Columns(e.ColumnIndex).Name <> "Approved" Then Exit Sub
+        Dim item As blitemApprovedCode = ApprovedCodeItem(dgvMACAddresses(e.ColumnIndex, e.RowIndex).Value, True)
+        If item IsNot Nothing Then dgvMACAddresses(e.ColumnIndex, e.RowIndex).Value = item.Approved
+    End Sub
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 
         Try
