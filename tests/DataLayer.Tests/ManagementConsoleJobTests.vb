@@ -85,6 +85,40 @@ Public Class ManagementConsoleJobTests
     End Sub
 
     <Fact>
+    Public Sub AMacAddressApprovedInTheRemoteMachineWindowIsSavedAndACheckoutIsCheckedInByForce()
+        ' As Remote Machines > Open does (C4): the grid's Approved column set to Yes as the combo leaves it, OK; then the
+        ' force check-in of the other machine's open checkout.
+        Dim form As New WicMgmtConsole.frmRemoteMachineMIMETO()
+        form.RemoteMachine = Instance.SecurityServicesAgent.GetRemoteMachineByID("CLINIC-LAPTOP1")
+        form.Mode = WIC.Windows.Common.FormModeTypeEnum.Edit
+        Dim member As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        form.GetType().GetMethod("frmRemoteMachine_Load", member).Invoke(form, New Object() {form, EventArgs.Empty})
+        Dim grid As DataGridView = CType(form.GetType().GetProperty("dgvMACAddresses", member).GetValue(form), DataGridView)
+        grid("Approved", 0).Value = "Yes"
+        form.GetType().GetMethod("btnOK_Click", member).Invoke(form, New Object() {form, EventArgs.Empty})
+        Dim filter As New DataTable("DTParms", "nsDTParms")
+        filter.Columns.Add("Parameter", GetType(String))
+        filter.Columns.Add("Value", GetType(String))
+        filter.Rows.Add("ClientComputerName", "CLINIC-LAPTOP1")
+        Dim agent As New DataSyncServicesMIMETOAgent(True)
+        Assert.Equal("Y", agent.MIMETO_MachineRegistrationGet(filter).Tables(0).Rows(0)("Approved"))
+
+        Dim checkout As Ralrivel.DataSynchronizationMIMETO.Checkout = agent.CheckoutGetLastByMachineName("CLINIC-LAPTOP2", 1)(0)
+        Assert.Equal(DateTime.MinValue, checkout.CheckInFinish)
+        agent.DataSyncForceCheckIn(checkout.ID)
+        Assert.NotEqual(DateTime.MinValue, agent.CheckoutGetLastByMachineName("CLINIC-LAPTOP2", 1)(0).CheckInFinish)
+        Assert.True(Instance.SecurityServicesAgent.GetRemoteMachineByID("CLINIC-LAPTOP2").ForcedCheckInBoolean)
+    End Sub
+
+    <Fact>
+    Public Sub TheOverallMetricsListTheShippedCheckInWithItsChangesAndConflict()
+        ' As MIMETO Administration > Overall Metrics lists them (C5), which the checkout history detail prints.
+        Dim checkIn As Ralrivel.DataSynchronizationMIMETO.MIMETO_OverallMetric = New DataSyncServicesMIMETOAgent(True).GetOverallMetrics().Cast(Of Ralrivel.DataSynchronizationMIMETO.MIMETO_OverallMetric)().Single(Function(metric) metric.MachineName = "CLINIC-LAPTOP1" AndAlso metric.DataSyncType = "I")
+        Assert.Equal(19, checkIn.RecordVolume)
+        Assert.Equal(1, checkIn.RecordConflicts)
+    End Sub
+
+    <Fact>
     Public Sub AVendorEmailSettingIsSavedAndReadBackAsTheConsoleListsIt()
         ' As the console's E-mail Settings edit does (C6): the vendors' e-mail request, a new server, saved and listed again.
         Dim request As WIC.Security.CommRequest = CType(Instance.SecurityServicesAgent.GetCommRequests("EMAIL", "VENDOR")(0), WIC.Security.CommRequest)
