@@ -86,8 +86,6 @@ INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 1, 'clinic1
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (1, 1, 'clinic1');
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (3, 1, 'clinic1');
 
-INSERT INTO V_STAFFINGASSIGNMENTS (USERID, LOCATIONID, CLINICNAME, ROLEID, ROLENAME) VALUES ('clinic1', 2, 'Central Clinic', 1, 'Clinic Administrator');
-
 -- FEATURE: every function the programs check (056 FeatureTypeEnum: menus, toolbar buttons, the system administration,
 -- management console, reference utility, vendor and financial functions), one row a feature number. OR IGNORE: a job's
 -- own section may name the same feature.
@@ -447,7 +445,6 @@ INSERT INTO Role (RoleID, RoleName, DESCRIPTION) VALUES (2, 'Clinic Aide', 'Runs
 INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (1, 2);
 INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('aide01', 'NIWKYCedHPpj4WC8fRE+UA==', 'Ada', 'Aide', 'C', '2099-12-31', 'N', 'C', '2024-01-01', 'N', 'N', 'N', 'N');
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 2, 'aide01');
-INSERT INTO V_STAFFINGASSIGNMENTS (USERID, LOCATIONID, CLINICNAME, ROLEID, ROLENAME) VALUES ('aide01', 2, 'Central Clinic', 2, 'Clinic Aide');
 
 -- Password, lockout and session rules.
 INSERT INTO SecuritySettings (SecuritySettingsID, PwdMinimumLength, PwdExpiresAfterDays, PwdCannotReuseLast, PwdFormatUpper, PwdFormatLower, PwdFormatNumeric, PwdFormatSpecialCharacters, PwdDictionaryCheck, PwdDefaultType, PwdResetValue, LockoutAfterAttempts, LockoutMinutes, UserSessionTimeoutMinutes) VALUES (1, 8, 90, 5, 'Y', 'Y', 'Y', 'N', 'N', 'G', 'Reset2024!', 3, 15, 30);

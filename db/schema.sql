@@ -7961,15 +7961,14 @@ CREATE TABLE V_ROLEPERMISSION (
     FeatureGroup varchar(255) NULL
 );
 
--- V_STAFFINGASSIGNMENTS (a view in the product; a table here): WIC/Security/Mapping/UserLocationRoleItemMapping.vb
-CREATE TABLE V_STAFFINGASSIGNMENTS (
-    USERID varchar(20) NOT NULL,
-    LOCATIONID int NULL,
-    CLINICNAME varchar(255) NULL,
-    ROLEID int NULL,
-    ROLENAME varchar(50) NULL,
-    PRIMARY KEY (USERID)
-);
+-- V_STAFFINGASSIGNMENTS: WIC/Security/Mapping/UserLocationRoleItemMapping.vb; a user's staffing assignments
+-- (USERLOCATIONROLE) with the clinic's and the role's names, which the user profile window lists and saves back.
+CREATE VIEW V_STAFFINGASSIGNMENTS AS
+SELECT r.USERID, r.LOCATIONID, s.SERVICESITENAME AS CLINICNAME, r.ROLEID, ro.RoleName AS ROLENAME
+FROM USERLOCATIONROLE r
+INNER JOIN LOCATION l ON l.LocationID = r.LOCATIONID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = l.AgencyID AND s.SERVICESITEID = l.ServiceSiteID
+LEFT JOIN Role ro ON ro.RoleID = r.ROLEID;
 
 -- V_USERLOCATIONS: WIC/Security/Mapping/UserLocationMapping.vb; the locations a user holds a role at
 -- (USERLOCATIONROLE), with the agency's and the clinic's names (AGENCY, SERVICESITE), which the location picker shows,

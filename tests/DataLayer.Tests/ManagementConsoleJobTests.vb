@@ -34,6 +34,10 @@ Public Class ManagementConsoleJobTests
         Call New Translator().toXML(profile, sent)
 
         Assert.Equal("", ServiceInstance.SecurityServices().SaveUserProfile(sent))
+        ' The user profile window opens the user with the assignment, which its OK saves back.
+        Dim opened As New WIC.Security.UserProfile()
+        Call New Translator().fromXML(ServiceInstance.SecurityServices().GetUserProfile("NURSE09"), CType(opened, BusinessObject))
+        Assert.Equal("State Office", opened.UserLocationRoleListItems.Cast(Of WIC.Security.UserLocationRoleListItem)().Single().ClinicName)
 
         mServices.WorkOnlineAs("NURSE09", "Reset2024!")
         Dim user As New WIC.Security.User()
