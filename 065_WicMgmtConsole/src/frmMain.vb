@@ -310,7 +310,7 @@ Public Class frmMain
 				GuiUtils.AddColumnToTableStyle(mdgTableStyle, "StartDateTime", "Start" & ControlChars.CrLf & "Date", 115, "MM/dd/yyy hh:mm tt")
 				GuiUtils.AddColumnToTableStyle(mdgTableStyle, "UserID", ControlChars.CrLf & "Username", 100)
 				GuiUtils.AddColumnToTableStyle(mdgTableStyle, "EndDateTime", "End" & ControlChars.CrLf & "Date", 115, "MM/dd/yyy hh:mm tt")
-				GuiUtils.AddColumnToTableStyle(mdgTableStyle, "Duration", "(HH:MM:SS)" & ControlChars.CrLf & "Duration", RemoteMachineApprovedColumnWidth, "hh:mm:ss", HorizontalAlignment.Left)
+				GuiUtils.AddColumnToTableStyle(mdgTableStyle, "Duration", "(HH:MM:SS)" & ControlChars.CrLf & "Duration", RemoteMachineApprovedColumnWidth, "hh\:mm\:ss", HorizontalAlignment.Left)
 				GuiUtils.AddColumnToTableStyle(mdgTableStyle, "RecordVolume", "Record " & ChrW(3) & ControlChars.CrLf & "Volume " & ChrW(3), 75, "###,###,##0", HorizontalAlignment.Right)
 				GuiUtils.AddColumnToTableStyle(mdgTableStyle, "RecordConflicts", "Record " & ChrW(3) & ControlChars.CrLf & "Conflicts " & ChrW(3), 75, "###,###,##0", HorizontalAlignment.Right)
 
