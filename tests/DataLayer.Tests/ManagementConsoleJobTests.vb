@@ -120,6 +120,13 @@ Public Class ManagementConsoleJobTests
         Dim checkIn As Ralrivel.DataSynchronizationMIMETO.MIMETO_OverallMetric = New DataSyncServicesMIMETOAgent(True).GetOverallMetrics().Cast(Of Ralrivel.DataSynchronizationMIMETO.MIMETO_OverallMetric)().Single(Function(metric) metric.MachineName = "CLINIC-LAPTOP1" AndAlso metric.DataSyncType = "I")
         Assert.Equal(19, checkIn.RecordVolume)
         Assert.Equal(1, checkIn.RecordConflicts)
+        ' The row's Print Checkout History Detail reads that check-in's conflict into the report's data set.
+        Dim parameters As New DataTable("DTParms", "nsDTParms")
+        parameters.Columns.Add("Parameter", GetType(String))
+        parameters.Columns.Add("Value", GetType(String))
+        parameters.Rows.Add("CheckoutID", CStr(checkIn.ID))
+        parameters.Rows.Add("DataSyncType", checkIn.DataSyncType)
+        Assert.Equal("LASTNAME", New DataSyncServicesMIMETOAgent(True).rptMIMETO002(parameters).SynchronizationConflicts.Single().ColumnName)
     End Sub
 
     <Fact>
