@@ -33,8 +33,9 @@ Namespace Global.WicServicesStandIn
             "DataSyncServicesMIMETO.MIMETO_SkeletonsForSelectedClinicGetBySelectedClinicID"
         }
 
-        ''' <summary>The operations whose callers use the text as it is (the URL of an online page the vendor windows open).</summary>
-        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL"}
+        ''' <summary>The operations whose callers use the text as it is (the URL of an online page the vendor windows open, the
+        ''' next number of an EBT batch file that the EBT management window shows).</summary>
+        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum"}
 
         ''' <summary>The operation the calling thread answers ("Service.Operation").</summary>
         <ThreadStatic> Public Current As String

@@ -46,4 +46,19 @@ Public Class SystemAdminJobTests
         Assert.Equal(7L, New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber().GetNextSequenceNumber("APL"))
     End Sub
 
+    ''' <summary>Y4: the EBT settings saved in the EBT management window are the ones it reads back.</summary>
+    <Fact>
+    Public Sub TheEBTSettingsSavedAreTheOnesReadBack()
+        Dim settings As New Ralrivel.PrineTix.QUALATIAConnectionInfo(New Ralrivel.PrineTix.dsQUALATIAConnectionInfo())
+        settings.LoadConnectionInfo()
+        settings.EBTBatchFileReceivePath = "/srv/ebt/receive"
+        settings.FileArchivePath = "/srv/ebt/archive"
+        settings.SaveEBTConnectionInfo()
+
+        Dim saved As New Ralrivel.PrineTix.QUALATIAConnectionInfo(New Ralrivel.PrineTix.dsQUALATIAConnectionInfo())
+        saved.LoadConnectionInfo()
+        Assert.Equal("/srv/ebt/receive", saved.EBTBatchFileReceivePath)
+        Assert.Equal("/srv/ebt/archive", saved.FileArchivePath)
+    End Sub
+
 End Class
