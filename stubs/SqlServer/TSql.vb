@@ -400,6 +400,7 @@ Friend Module TSql
     Public Function Rewrite(ByVal src As List(Of Tok), ByVal ctx As IRewriteContext) As String
         Dim L As New List(Of Tok)(src)
         SelectInto(L)
+        SelectAssignedNames(L)
         ForXmlPath(L)
         Dim limits As New List(Of KeyValuePair(Of Integer, String))
         Dim depth As Integer = 0
@@ -814,6 +815,42 @@ Friend Module TSql
             L.InsertRange(sel + 2, args)
             f = L.FindIndex(sel, Function(t) t.Isw("FOR"))
         End While
+    End Sub
+
+    ''' <summary>
+    ''' A select-list item written name = expression (SELECT REDEEMEDCYM = MIN(...), ...) becomes expression AS name;
+    ''' @variable = expression (an assignment) stays.
+    ''' </summary>
+    Private Sub SelectAssignedNames(ByVal L As List(Of Tok))
+        For s = 0 To L.Count - 1
+            If Not L(s).Isw("SELECT") Then Continue For
+            Dim itemStart As Integer = NextSig(L, s)
+            Dim d As Integer = 0
+            Dim k As Integer = itemStart
+            While k <= L.Count
+                Dim atEnd As Boolean = k = L.Count OrElse (d = 0 AndAlso (L(k).Kind = TK.Comma OrElse L(k).Kind = TK.Semi OrElse L(k).Kind = TK.RParen OrElse L(k).Isw("FROM", "WHERE", "INTO", "UNION", "GROUP", "ORDER")))
+                If atEnd Then
+                    Dim eq As Integer = If(itemStart < L.Count, NextSig(L, itemStart), L.Count)
+                    If itemStart < k AndAlso L(itemStart).IsName AndAlso eq < k AndAlso L(eq).Kind = TK.Op AndAlso L(eq).Text = "=" Then
+                        Dim name As Tok = L(itemStart)
+                        L.Insert(k, New Tok(TK.Space, " "))
+                        L.Insert(k + 1, W("AS"))
+                        L.Insert(k + 2, New Tok(TK.Space, " "))
+                        L.Insert(k + 3, name)
+                        L.Insert(k + 4, New Tok(TK.Space, " "))
+                        L.RemoveRange(itemStart, eq - itemStart + 1)
+                        k += 5 - (eq - itemStart + 1)
+                    End If
+                    If k >= L.Count OrElse L(k).Kind <> TK.Comma Then Exit While
+                    itemStart = NextSig(L, k)
+                ElseIf L(k).Kind = TK.LParen Then
+                    d += 1
+                ElseIf L(k).Kind = TK.RParen Then
+                    d -= 1
+                End If
+                k += 1
+            End While
+        Next
     End Sub
 
     ''' <summary>

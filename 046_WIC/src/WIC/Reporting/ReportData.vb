@@ -2,7 +2,7 @@ Namespace WIC.Reporting
 
     ''' <summary>
     ''' What a business manager hands back for a report: the report file name, the rows (kept as
-    ''' the XML text and schema of a DataSet, so they travel as text) and the report parameters.
+    ''' the XML text and schema of a DataSet, so they travel as text) and the report parameters (as text too).
     ''' </summary>
     <Serializable()> _
     Public Class ReportData
@@ -78,6 +78,23 @@ Namespace WIC.Reporting
         Public Function GetReportParameters() As ReportParameter()
             Return mReportParameters
         End Function
+
+        ''' <summary>The report parameters (names and values) as XML text, so that they travel with the rows from the
+        ''' web services to the window that prints the report.</summary>
+        Public Property XMLParameters() As String
+            Get
+                Using writer As New System.IO.StringWriter()
+                    Call New System.Xml.Serialization.XmlSerializer(GetType(ReportParameter())).Serialize(writer, mReportParameters)
+                    Return writer.ToString()
+                End Using
+            End Get
+            Set(ByVal value As String)
+                If String.IsNullOrEmpty(value) Then Return
+                Using reader As New System.IO.StringReader(value)
+                    mReportParameters = CType(New System.Xml.Serialization.XmlSerializer(GetType(ReportParameter())).Deserialize(reader), ReportParameter())
+                End Using
+            End Set
+        End Property
 
     End Class
 
