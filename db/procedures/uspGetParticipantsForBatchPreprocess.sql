@@ -9,7 +9,8 @@
 -- (V_MEMBERINFOS with the pregnancy's and the bloodwork's), their food instrument sets (V_OUTSTANDINGSETS, with whether
 -- every unpaid instrument of the set is voided), the infants of their latest postpartum record, their food
 -- prescriptions, the prescriptions' items and the items' reasons, their education contacts and their certifications.
--- Parameters: @pUserId varchar(20), @pCertTermReason varchar(200), @pAgencyID varchar(3), @pServiceSiteID varchar(3), @pIssuanceType int, @pStartRow int, @pEndRow int, @pLastLdtu datetime, @pToday datetime, @pHouseHoldId varchar(8), @pCity varchar(30)
+-- With @pCountFlag 1 (GetParticipantsForBatchPreprocessCount) one result set only: the number of those members.
+-- Parameters: @pUserId varchar(20), @pCertTermReason varchar(200), @pAgencyID varchar(3), @pServiceSiteID varchar(3), @pIssuanceType int, @pStartRow int, @pEndRow int, @pLastLdtu datetime, @pToday datetime, @pHouseHoldId varchar(8), @pCity varchar(30), @pCountFlag int
 SET NOCOUNT ON;
 SELECT * INTO #BatchMember FROM (
     SELECT ROW_NUMBER() OVER (ORDER BY m.HOUSEHOLDID, m.STATEWICID) AS ROWNUMBER,
@@ -39,6 +40,13 @@ SELECT * INTO #BatchMember FROM (
       AND (ISNULL(m.TERMINATED, 'N') <> 'Y' OR CHARINDEX(',' + c.CERTTERMREASON + ',', ',' + ISNULL(@pCertTermReason, '') + ',') > 0)
 ) x
 WHERE ROWNUMBER BETWEEN @pStartRow AND @pEndRow;
+
+IF @pCountFlag = 1
+BEGIN
+    SELECT COUNT(*) AS MEMBERCOUNT FROM #BatchMember;
+    DROP TABLE #BatchMember;
+    RETURN;
+END
 
 SELECT * FROM #BatchMember ORDER BY ROWNUMBER;
 

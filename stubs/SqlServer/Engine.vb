@@ -552,7 +552,7 @@ Friend Class Engine
 
     ''' <summary>
     ''' Runs db/procedures/&lt;name&gt;.sql. Its line "-- Parameters: @a [type], @b [type] OUTPUT" names the
-    ''' parameters in order; arguments bind by name, else by position. Output values go back into the arguments.
+    ''' parameters in order; arguments bind by name (trailing blanks aside, as SQL Server compares names), else by position. Output values go back into the arguments.
     ''' </summary>
     ''' <summary>db/procedures/&lt;name&gt;.sql, or Nothing when there is none.</summary>
     Private Function ProcedureFile(ByVal name As String) As String
@@ -580,7 +580,7 @@ Friend Class Engine
         Dim bound As New Dictionary(Of ProcArg, String)
         For k = 0 To args.Count - 1
             Dim a = args(k)
-            Dim p As String = pars.FirstOrDefault(Function(x) x.Equals(a.Name, StringComparison.OrdinalIgnoreCase))
+            Dim p As String = pars.FirstOrDefault(Function(x) x.Equals(a.Name.TrimEnd(), StringComparison.OrdinalIgnoreCase))
             If p Is Nothing AndAlso k < pars.Count Then p = pars(k)
             If p Is Nothing Then Throw New SqlError(8144, "Procedure or function " & name & " has too many arguments specified.")
             Assign(ps, p, a.Value)

@@ -25,4 +25,20 @@ Public Class IncomeEligibilityTests
         Assert.Null(limits.GetIncomeEligibilityAmount(5))
     End Sub
 
+    <Fact>
+    Public Sub AScreeningCopiedFromACopyKeepsTheFirstScreenDate()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, WICSTATUS, LASTNAME, FIRSTNAME) VALUES ('30000001', '40000001', 'C', 'Lee', 'Ann')")
+        helper.ExecuteNonQuery("INSERT INTO INCOMECONTACT (STATEWICID, SCREENDATE, HOUSEHOLDSIZE, ORIGINALSCREENDATE) VALUES ('30000001', '2026-02-10', 2, '2026-01-05')")
+        Dim copy As New IncomeContact()
+        copy.StateWicId = "30000001"
+        copy.ScreenDate = #3/12/2026#
+        copy.OriginalScreenDate = #2/10/2026#
+        copy.HouseholdSize = 2
+
+        Call New ParticipantManager().SaveIncomeContact(copy, False)
+
+        Assert.Equal(#1/5/2026#, CDate(helper.ExecuteScalar("SELECT ORIGINALSCREENDATE FROM INCOMECONTACT WHERE STATEWICID = '30000001' AND SCREENDATE = '2026-03-12'")))
+    End Sub
+
 End Class
