@@ -5334,26 +5334,6 @@ CREATE TABLE V_BF_INVENTORY_DETAIL_REPORTLISTITEMS (
     ServiceSiteName varchar(255) NULL
 );
 
--- V_BP_INVENTORY_DETAIL (a view in the product; a table here): WIC/Inventory/Mapping/BPInventoryReportListItemMapping.vb
-CREATE TABLE V_BP_INVENTORY_DETAIL (
-    ProductID int NULL,
-    AgencyID varchar(3) NULL,
-    Name varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUseCode varchar(1) NULL,
-    SubClassUseDescription varchar(135) NULL,
-    SubClassUseType varchar(1) NULL,
-    SubClassTypeDescription varchar(135) NULL,
-    TransactionDate datetime NULL,
-    UnitsConsigned int NULL,
-    UnitsIssued int NULL,
-    UnitsLoaned int NULL
-);
-
 -- V_BREASTPUMP_PENDING_RECEIPTS (a view in the product; a table here): WIC/Inventory/Mapping/BreastPumpPendingReceiptsListItemMapping.vb
 CREATE TABLE V_BREASTPUMP_PENDING_RECEIPTS (
     ManufacturerName varchar(30) NULL,
@@ -5368,31 +5348,6 @@ CREATE TABLE V_BREASTPUMP_PENDING_RECEIPTS (
     ORDERPACKAGINGQTY int NULL,
     LINEITEMQTYORDERED int NULL,
     LINEITEMQTYRECEIVED int NULL
-);
-
--- V_INVENTORY_DETAIL (a view in the product; a table here): WIC/Inventory/Mapping/InventoryReportListItemMapping.vb
-CREATE TABLE V_INVENTORY_DETAIL (
-    ProductId int NULL,
-    UnitsOrdered int NULL,
-    UnitsReceived int NULL,
-    PendingReceipt int NULL,
-    UnitsConsigned int NULL,
-    UnitsOnHand int NULL,
-    SubClass varchar(2) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUseCode varchar(1) NULL,
-    SubClassUseType varchar(1) NULL,
-    SubClassUseDescription varchar(135) NULL,
-    SubClassTypeDescription varchar(135) NULL
-);
-
--- V_INVENTORY_RECEIVED (a view in the product; a table here): WIC/Inventory/Mapping/InventoryReceivedItemMapping.vb
-CREATE TABLE V_INVENTORY_RECEIVED (
-    ProductId int NULL,
-    Quantity int NULL,
-    RECEIVEDDATE datetime NULL
 );
 
 -- V_MANUFACTURERBRAND (a view in the product; a table here): WIC/Inventory/Mapping/ManufacturerBrandListItemMapping.vb
@@ -11456,6 +11411,75 @@ SELECT o.ORDERREQUESTID AS ORDERREQUESTID, o.EXTERNALVENDORID AS EXTERNALVENDORI
        v.NAME AS EXTERNALVENDORNAME, o.STATUS AS STATUS
 FROM ORDERREQUEST o
 LEFT JOIN EXTERNALVENDOR v ON v.EXTERNALVENDORID = o.EXTERNALVENDORID;
+
+-- V_BP_INVENTORY_DETAIL, V_INVENTORY_DETAIL, V_INVENTORY_RECEIVED: 051 WIC/Inventory/Mapping BPInventoryReportListItemMapping,
+-- InventoryReportListItemMapping, InventoryReceivedItemMapping (InventoryManager.GetBPInventoryReportListItems by clinic,
+-- sub class use and type and transaction dates; GetInventoryInfo by sub class; 062 frmBreastpumpIssuanceReportDialog's
+-- Breast Pump Inventory report). In the product views. V_BP_INVENTORY_DETAIL: the breast pumps' (PRODUCT.SUBCLASS 'P')
+-- movements at a clinic, a row each: consigned to the clinic's inventory location (INVENTORYCONSIGNEDTRANS), issued to a
+-- participant of the clinic (INVENTORYISSUED, the clinic as GetInventoryIssuedForProductClinic takes it, the member's),
+-- loaned from it (INVENTORYITEMHISTORY status L). V_INVENTORY_RECEIVED: each receipt of an order item (ORDERITEMRECEIVED)
+-- with its product. V_INVENTORY_DETAIL: each product with stock (INVENTORY): units ordered on orders not cancelled ('03')
+-- and received, consigned to locations, and on hand (untracked: QUANTITYINSTOCK; tracked: the items neither consigned,
+-- issued, loaned nor retired, as Manage Inventory adds them); the product named and described as in V_PRODUCTS.
+CREATE VIEW V_INVENTORY_RECEIVED AS
+SELECT oi.PRODUCTID AS ProductId, r.QUANTITY AS Quantity, r.RECEIVEDDATE AS RECEIVEDDATE
+FROM ORDERITEMRECEIVED r
+JOIN ORDERITEM oi ON oi.ORDERREQUESTID = r.ORDERREQUESTID AND oi.ORDERITEMID = r.ORDERITEMID;
+CREATE VIEW V_INVENTORY_DETAIL AS
+SELECT p.PRODUCTID AS ProductId, o.UnitsOrdered AS UnitsOrdered, o.UnitsReceived AS UnitsReceived,
+       o.UnitsOrdered - o.UnitsReceived AS PendingReceipt,
+       COALESCE((SELECT SUM(c.QUANTITY) FROM INVENTORYCONSIGNED c WHERE c.INVENTORYID = inv.INVENTORYID), 0) AS UnitsConsigned,
+       CASE WHEN inv.ISTRACKED = 'Y'
+            THEN (SELECT COUNT(*) FROM INVENTORYITEM it WHERE it.INVENTORYID = inv.INVENTORYID AND COALESCE(it.STATUS, '') NOT IN ('C', 'I', 'L', 'X'))
+            ELSE COALESCE(inv.QUANTITYINSTOCK, 0) END AS UnitsOnHand,
+       p.SUBCLASS AS SubClass, m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.SUBCLASSUSE AS SubClassUseCode, p.SUBCLASSTYPE AS SubClassUseType,
+       COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SubClassUseDescription, COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SubClassTypeDescription
+FROM INVENTORY inv
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+JOIN (SELECT p2.PRODUCTID AS PRODUCTID,
+             COALESCE((SELECT SUM(oi.QUANTITY) FROM ORDERITEM oi JOIN ORDERREQUEST o ON o.ORDERREQUESTID = oi.ORDERREQUESTID
+                       WHERE oi.PRODUCTID = p2.PRODUCTID AND COALESCE(o.STATUS, '') <> '03'), 0) AS UnitsOrdered,
+             COALESCE((SELECT SUM(r.Quantity) FROM V_INVENTORY_RECEIVED r WHERE r.ProductId = p2.PRODUCTID), 0) AS UnitsReceived
+      FROM PRODUCT p2) o ON o.PRODUCTID = p.PRODUCTID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
+CREATE VIEW V_BP_INVENTORY_DETAIL AS
+SELECT p.PRODUCTID AS ProductID, x.AGENCYID AS AgencyID, ag.NAME AS Name, x.SERVICESITEID AS ServiceSiteId,
+       ss.SERVICESITENAME AS ServiceSiteName, m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.SUBCLASSUSE AS SubClassUseCode, COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SubClassUseDescription,
+       p.SUBCLASSTYPE AS SubClassUseType, COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SubClassTypeDescription,
+       x.TransactionDate AS TransactionDate, x.UnitsConsigned AS UnitsConsigned, x.UnitsIssued AS UnitsIssued,
+       x.UnitsLoaned AS UnitsLoaned
+FROM (SELECT ct.INVENTORYID AS INVENTORYID, l.AgencyID AS AGENCYID, l.ServiceSiteID AS SERVICESITEID,
+             ct.CONSIGNEDDTTM AS TransactionDate, ct.QUANTITY AS UnitsConsigned, 0 AS UnitsIssued, 0 AS UnitsLoaned
+      FROM INVENTORYCONSIGNEDTRANS ct
+      JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = ct.INVENTORYLOCATIONID
+      JOIN LOCATION l ON l.LocationID = il.LOCATIONID
+      UNION ALL
+      SELECT ii.INVENTORYID, mb.AGENCYID, mb.SERVICESITEID, ii.ISSUEDDATE, 0, COALESCE(ii.QUANTITY, 1), 0
+      FROM INVENTORYISSUED ii
+      JOIN CUSTOMER cu ON cu.CUSTOMERID = ii.CUSTOMERID
+      JOIN MEMBER mb ON mb.STATEWICID = cu.STATEWICID
+      UNION ALL
+      SELECT h.INVENTORYID, l.AgencyID, l.ServiceSiteID, h.STATUSDATE, 0, 0, 1
+      FROM INVENTORYITEMHISTORY h
+      JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = h.INVENTORYLOCATIONID
+      JOIN LOCATION l ON l.LocationID = il.LOCATIONID
+      WHERE h.STATUS = 'L') x
+JOIN INVENTORY inv ON inv.INVENTORYID = x.INVENTORYID
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID AND p.SUBCLASS = 'P'
+LEFT JOIN AGENCY ag ON ag.AGENCYID = x.AGENCYID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = x.AGENCYID AND ss.SERVICESITEID = x.SERVICESITEID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
 
 -- P6 waiting list (062 frmWaitingListManager; 055 ParticipantManager.GetWaitingListItems / GetWaitingListActivationListItems):
 -- the two views the product has, replacing their stand-in tables. An entry is on the list while its REASONREMOVED is

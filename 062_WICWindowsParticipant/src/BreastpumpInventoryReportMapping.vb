@@ -27,9 +27,7 @@ Public Class BreastpumpInventoryReportMapping
         fields(11) = New TTXFieldMapping("SubClassUseType", "SubClassUseType")
         fields(12) = New TTXFieldMapping("SubClassUseDescription", "SubClassUseDescription")
         fields(13) = New TTXFieldMapping("SubClassTypeDescription", "SubClassTypeDescription")
-        ' The two names differ here, so each must keep matching its own side. The breastfeeding
-        ' mapping uses ReceivedDate for both.
-        fields(14) = New TTXFieldMapping("DateReceived", "ReceivedDate")
+        fields(14) = New TTXFieldMapping("ReceivedDate", "ReceivedDate")
         fields(15) = New TTXFieldMapping("Quantity", "Quantity")
         TTXFieldMappings = fields
 

@@ -164,6 +164,15 @@ Public Class BreastfeedingEquipmentInventoryJobTests
         Assert.Equal(1, ConsignedCount(inventoryId))
         Dim retired = manager.GetConsignedBreastpumpItems("SN901", "X", 10, ClinicLocationId).Cast(Of ConsignedBreastpumpItem)().Single()
         Assert.Equal("Retired", retired.Disposition)
+
+        ' The Breast Pump Inventory report (062 frmBreastpumpIssuanceReportDialog): the two pumps consigned to the Central
+        ' Clinic (010/011) in the date range, none at the North Clinic; by product, the two ordered, one still consigned.
+        Dim rows = manager.GetBPInventoryReportListItems({"010,011"}, "", "", Today.AddDays(-1), Today).Cast(Of BPInventoryReportListItem)().Where(Function(r) r.ProductID = 10).ToList()
+        Assert.Equal({1, 1}, rows.Select(Function(r) r.UnitsConsigned))
+        Assert.Equal("Central Clinic", rows(0).ServiceSiteName)
+        Assert.Empty(manager.GetBPInventoryReportListItems({"010,012"}, "", "", Today.AddDays(-1), Today).Cast(Of BPInventoryReportListItem)())
+        Dim stock = manager.GetInventoryInfo("P", "", "").InventoryReportListItems.Cast(Of InventoryReportListItem)().Single(Function(r) r.ProductId = 10)
+        Assert.Equal({2, 0, 2, 1, 0}, {stock.UnitsOrdered, stock.UnitsReceived, stock.PendingReceipt, stock.UnitsConsigned, stock.UnitsOnHand})
     End Sub
 
 End Class
