@@ -2028,22 +2028,6 @@ CREATE TABLE V_DUAL_PARTICIPATION (
     PaidDate datetime NULL
 );
 
--- V_ENROLLED_VS_CASELOAD_ASSIGNED (a view in the product; a table here): Mapping/ActualEnrollmentVsCaseloadAssignedListItemMapping.vb
-CREATE TABLE V_ENROLLED_VS_CASELOAD_ASSIGNED (
-    COUNTY varchar(3) NULL,
-    COUNTYDESC varchar(50) NULL,
-    SERVICESITEID varchar(3) NULL,
-    SERVICESITENAME varchar(50) NULL,
-    WICSTATUS varchar(1) NULL,
-    WICSTATUSDESC varchar(25) NULL,
-    MUNICIPALITY varchar(4) NULL,
-    MUNICIPALITYDESC varchar(35) NULL,
-    WICSTATUSOrder int NULL,
-    CASELOADASSIGNED int NULL,
-    ACTUALENROLLED int NULL,
-    PARTICIPATIONCYM int NULL
-);
-
 -- V_ENROLLMENT_CASES (a view in the product; a table here): Mapping/DualParticipationCasesListItemMapping.vb
 CREATE TABLE V_ENROLLMENT_CASES (
     AGENCYID1 varchar(3) NULL,
@@ -11105,6 +11089,41 @@ SELECT DISTINCT u.USERID AS USERID, l.AgencyID AS AGENCYID, l.ServiceSiteID AS S
 FROM USERLOCATIONROLE r
 JOIN LOCATION l ON l.LocationID = r.LOCATIONID
 JOIN USERPROFILE u ON u.USERID = r.USERID;
+
+-- V_ENROLLED_VS_CASELOAD_ASSIGNED: 044 Mapping/ActualEnrollmentVsCaseloadAssignedListItemMapping.vb
+-- (CaseLoadManager.GetEnrolledVsCaseloadAssignedItems by PARTICIPATIONCYM yyyyMM; 062 frmStateOfficeReportList's Actual
+-- Enrollment versus Caseload Assigned report). In the product a view: for each month (the last ten years to this one),
+-- the members enrolled, unduplicated (a certification in effect that month: CERTCONTACT effective before its end, ending
+-- and not terminated before its start), by their clinic, WIC category and household's county and legal municipality;
+-- and each clinic's caseload assigned by WIC category (STATUSASSIGNEDCASELOADSS, as Edit Assigned Caseload saves it) on
+-- a row of its own with the clinic's county; names from COUNTY, SERVICESITE, WICSTATUS, LEGALMUNICIPALITY.
+CREATE VIEW V_ENROLLED_VS_CASELOAD_ASSIGNED AS
+WITH RECURSIVE months(d) AS (
+    SELECT date('now', 'localtime', 'start of month', '-10 years')
+    UNION ALL SELECT date(d, '+1 month') FROM months WHERE d < date('now', 'localtime', 'start of month')),
+counts(CYM, AGENCYID, SERVICESITEID, WICSTATUS, COUNTYCD, MUNICIPALITY, ASSIGNED, ENROLLED) AS (
+    SELECT CAST(strftime('%Y%m', mo.d) AS int), mb.AGENCYID, mb.SERVICESITEID, COALESCE(c.CERTWICSTATUS, mb.WICSTATUS),
+           h.COUNTYCD, h.LEGALMUNICIPALITYID, 0, COUNT(DISTINCT mb.STATEWICID)
+    FROM months mo
+    JOIN CERTCONTACT c ON c.CERTEFFECTIVEDATE < date(mo.d, '+1 month') AND c.CERTENDDATE >= mo.d
+                      AND COALESCE(c.CERTTERMDATE, mo.d) >= mo.d
+    JOIN MEMBER mb ON mb.STATEWICID = c.STATEWICID
+    LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = mb.HOUSEHOLDID
+    GROUP BY 1, 2, 3, 4, 5, 6
+    UNION ALL
+    SELECT CAST(strftime('%Y%m', mo.d) AS int), a.AGENCYID, a.SERVICESITEID, a.WICSTATUS, s.COUNTYCD, NULL, a.ASSIGNEDCASELOAD, 0
+    FROM months mo
+    CROSS JOIN STATUSASSIGNEDCASELOADSS a
+    JOIN SERVICESITE s ON s.AGENCYID = a.AGENCYID AND s.SERVICESITEID = a.SERVICESITEID)
+SELECT r.COUNTYCD AS COUNTY, co.NAME AS COUNTYDESC, r.SERVICESITEID AS SERVICESITEID, ss.SERVICESITENAME AS SERVICESITENAME,
+       r.WICSTATUS AS WICSTATUS, ws.Description AS WICSTATUSDESC, r.MUNICIPALITY AS MUNICIPALITY, lm.NAME AS MUNICIPALITYDESC,
+       CASE r.WICSTATUS WHEN 'P' THEN 1 WHEN 'B' THEN 2 WHEN 'N' THEN 3 WHEN 'I' THEN 4 WHEN 'C' THEN 5 ELSE 6 END AS WICSTATUSOrder,
+       r.ASSIGNED AS CASELOADASSIGNED, r.ENROLLED AS ACTUALENROLLED, r.CYM AS PARTICIPATIONCYM
+FROM counts r
+LEFT JOIN COUNTY co ON co.COUNTYCD = r.COUNTYCD
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = r.AGENCYID AND ss.SERVICESITEID = r.SERVICESITEID
+LEFT JOIN WICSTATUS ws ON ws.WICSTATUS = r.WICSTATUS
+LEFT JOIN LEGALMUNICIPALITY lm ON lm.LEGALMUNICIPALITYID = r.MUNICIPALITY;
 
 -- ======== NonWicWomanList (019): outreach (non-WIC) women, and breastfeeding items issued to them (028)
 -- V_NONWICWOMANINFANTLIST: 012 Mapping/NonWicWomanInfantListItemMapping.vb (NonWicMananger.GetNonWicWomen, the

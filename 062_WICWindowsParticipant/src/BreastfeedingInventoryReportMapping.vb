@@ -28,6 +28,8 @@ Public Class BreastfeedingInventoryReportMapping
         fields(11) = New TTXFieldMapping("SubClassUseType", "SubClassUseType")
         fields(12) = New TTXFieldMapping("SubClassUseDescription", "SubClassUseDescription")
         fields(13) = New TTXFieldMapping("SubClassTypeDescription", "SubClassTypeDescription")
+        ' Both names here are ReceivedDate, while the breastpump detail mapping pairs DateReceived
+        ' with ReceivedDate.
         fields(14) = New TTXFieldMapping("ReceivedDate", "ReceivedDate")
         fields(15) = New TTXFieldMapping("Quantity", "Quantity")
         TTXFieldMappings = fields

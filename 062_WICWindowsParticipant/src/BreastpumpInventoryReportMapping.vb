@@ -27,7 +27,9 @@ Public Class BreastpumpInventoryReportMapping
         fields(11) = New TTXFieldMapping("SubClassUseType", "SubClassUseType")
         fields(12) = New TTXFieldMapping("SubClassUseDescription", "SubClassUseDescription")
         fields(13) = New TTXFieldMapping("SubClassTypeDescription", "SubClassTypeDescription")
-        fields(14) = New TTXFieldMapping("ReceivedDate", "ReceivedDate")
+        ' The two names differ here, so each must keep matching its own side. The breastfeeding
+        ' mapping uses ReceivedDate for both.
+        fields(14) = New TTXFieldMapping("DateReceived", "ReceivedDate")
         fields(15) = New TTXFieldMapping("Quantity", "Quantity")
         TTXFieldMappings = fields
 

@@ -84,3 +84,36 @@ Public Class AssignedCaseloadJobTests
     End Sub
 
 End Class
+
+''' <summary>P9 Edit Assigned Caseload (060 frmEditAssignedCaseload: ParticipantManager.SaveClinicCaseLoad) and the state office's
+''' Actual Enrollment versus Caseload Assigned report (062 frmStateOfficeReportList: GetEnrolledVsCaseloadAssignedItems).</summary>
+Public Class EnrolledVsCaseloadAssignedJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub TheMonthsReportHoldsTheClinicsAssignedCaseloadAndItsEnrolledMembers()
+        ' The Central Clinic's caseload: 40 pregnant women; one pregnant member certified this month, in Capital City.
+        Dim caseload As New ClinicCaseLoad
+        caseload.ClinicAssignedCaseLoad.AgencyId = "010" : caseload.ClinicAssignedCaseLoad.ClinicId = "011" : caseload.ClinicAssignedCaseLoad.TotalAssignedCaseLoad = 40
+        Dim pregnant As New ClinicStatusAssignedCaseLoad
+        pregnant.AgencyId = "010" : pregnant.ServiceSiteId = "011" : pregnant.WicStatus = "P" : pregnant.AssignedCaseLoad = 40
+        caseload.ClinicStatusAssignedCaseLoads.Add(pregnant)
+        Dim participants As New WIC.Participant.ParticipantManager
+        participants.SaveClinicCaseLoad(caseload)
+        AddHousehold("H0000001")
+        AddMember("Z0000001", "H0000001", "ANA", Today.AddYears(-25), "P", 1, Today.AddMonths(6))
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTEFFECTIVEDATE, CERTENDDATE, CERTWICSTATUS) VALUES (1, 'Z0000001', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', 'P')", Today, Today.AddMonths(6))
+
+        Dim rows = New CaseLoadManager().GetEnrolledVsCaseloadAssignedItems(Today.Month, Today.Year).Cast(Of ActualEnrollmentVsCaseloadAssignedListItem)().ToList()
+        Assert.Equal({40}, rows.Where(Function(r) r.CaseloadAssigned > 0).Select(Function(r) r.CaseloadAssigned))
+        Dim enrolled = rows.Single(Function(r) r.ActualEnrolled > 0)
+        Assert.Equal({"011", "P", "Capital City", "1"}, {enrolled.ServiceSiteId, enrolled.WicStatusCode, enrolled.MunicipalityDesc, CStr(enrolled.ActualEnrolled)})
+        Assert.Empty(New CaseLoadManager().GetEnrolledVsCaseloadAssignedItems(Today.Month, Today.Year + 1))
+    End Sub
+
+End Class

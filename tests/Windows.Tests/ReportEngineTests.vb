@@ -54,4 +54,27 @@ Public Class ReportEngineTests
         File.Delete(output)
     End Sub
 
+    ''' <summary>P8 (state office): Actual Enrollment versus Caseload Assigned through its shipped definition: the rows and its
+    ''' state totals sub-report carry the layout's field names (County for CountCode, LocalAgencyID for ServiceSiteId).</summary>
+    <Fact>
+    Public Sub TheEnrollmentVersusCaseloadReportNamesItsRowsFieldsAsItsLayout()
+        Dim items As New WIC.CaseloadMgmt.ActualEnrollmentVsCaseloadAssignedListItems()
+        Dim item As New WIC.CaseloadMgmt.ActualEnrollmentVsCaseloadAssignedListItem()
+        item.CountCode = "001" : item.ServiceSiteId = "011" : item.WicStatusCode = "P" : item.CaseloadAssigned = 40
+        items.Add(item)
+        Dim output As String = Path.Combine(Path.GetTempPath(), "wic-aeca-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Dim definition As New WIC.Windows.Participant.EnrolledVsCaseloadAssignedReportDefintion(items, New IReportParameter() {New ReportParameter("parReportMonth", 202612)})
+        definition.ReportPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Reports", "rptActualEnrollmentVsCaseloadAssignedReport.rpt")
+
+        Dim engine As New ReportEngine()
+        engine.CreateReport(definition, New PDFOutputSettings(output))
+
+        Dim lines As String() = File.ReadAllLines(output)
+        Dim totals As Integer = Array.FindIndex(lines, Function(l) l.Trim() = "ActualEnrollmentVsCaseloadAssigned_TTX")
+        Dim header As String() = lines(totals + 1).Trim().Split(ControlChars.Tab)
+        Dim row As String() = lines(totals + 2).Trim(" "c).Split(ControlChars.Tab)
+        Assert.Equal({"001", "011", "40"}, {row(Array.IndexOf(header, "County")), row(Array.IndexOf(header, "LocalAgencyID")), row(Array.IndexOf(header, "CaseloadAssigned"))})
+        File.Delete(output)
+    End Sub
+
 End Class

@@ -16,7 +16,7 @@ Namespace WIC.Reporting
         Public Sub New()
         End Sub
 
-        Public Sub New(ByVal PropertyName As String, ByVal TTXFieldName As String, Optional ByVal Caption As String = "", Optional ByVal Format As String = "", Optional ByVal TextAlignment As System.Drawing.ContentAlignment = System.Drawing.ContentAlignment.BottomLeft)
+        Public Sub New(ByVal TTXFieldName As String, ByVal PropertyName As String, Optional ByVal Caption As String = "", Optional ByVal Format As String = "", Optional ByVal TextAlignment As System.Drawing.ContentAlignment = System.Drawing.ContentAlignment.BottomLeft)
             mPropertyName = PropertyName
             mTTXFieldName = TTXFieldName
             mCaption = Caption
