@@ -7401,31 +7401,21 @@ CREATE TABLE V_PARTICIPANTSUMMARY_RISKFACTORS (
     Description varchar(60) NULL
 );
 
--- V_PARTICIPANT_INVESTIGATION_RESULTS (a view in the product; a table here): Mapping/InvestigationResultListItemMapping.vb
-CREATE TABLE V_PARTICIPANT_INVESTIGATION_RESULTS (
-    StateWICId1 varchar(8) NULL,
-    HouseholdId1 varchar(8) NULL,
-    LastName1 varchar(25) NULL,
-    FirstName1 varchar(20) NULL,
-    MiddleInitial1 varchar(1) NULL,
-    Gender1 varchar(1) NULL,
-    DateOfBirth1 datetime NULL,
-    StateWICID2 varchar(8) NULL,
-    HouseholdID2 varchar(8) NULL,
-    LastName2 varchar(25) NULL,
-    FirstName2 varchar(20) NULL,
-    MiddleInitial2 varchar(1) NULL,
-    Gender2 varchar(1) NULL,
-    DateOfBirth2 datetime NULL,
-    ParticipationCYM int NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    PartCYMLastReported int NULL,
-    InvestigationCode varchar(2) NULL,
-    InvestigationDate datetime NULL
-);
+-- V_PARTICIPANT_INVESTIGATION_RESULTS: Mapping/InvestigationResultListItemMapping.vb (ParticipantManager
+-- .GetInvestigationResults by the first participant's WIC ID; 062 frmInvestigationResults, Duplicate Participant
+-- Investigation Results). In the product a view: each pair of participants found enrolled twice
+-- (DUPLICATEENROLLPARTICIPATION, which SaveInvestigationCode updates) with its agency's and clinic's names.
+CREATE VIEW V_PARTICIPANT_INVESTIGATION_RESULTS AS
+SELECT d.STATEWICID1 AS StateWICId1, d.HOUSEHOLDID1 AS HouseholdId1, d.LASTNAME1 AS LastName1, d.FIRSTNAME1 AS FirstName1,
+       d.MIDDLEINITIAL1 AS MiddleInitial1, d.GENDER1 AS Gender1, d.DATEOFBIRTH1 AS DateOfBirth1, d.STATEWICID2 AS StateWICID2,
+       d.HOUSEHOLDID2 AS HouseholdID2, d.LASTNAME2 AS LastName2, d.FIRSTNAME2 AS FirstName2, d.MIDDLEINITIAL2 AS MiddleInitial2,
+       d.GENDER2 AS Gender2, d.DATEOFBIRTH2 AS DateOfBirth2, d.PARTICIPATIONCYM AS ParticipationCYM, d.PARTAGENCYID AS AgencyId,
+       a.NAME AS AgencyName, d.PARTSERVICESITEID AS ServiceSiteId, s.SERVICESITENAME AS ServiceSiteName,
+       d.PARTCYMLASTREPORTED AS PartCYMLastReported, d.PARTINVESTIGATIONCD AS InvestigationCode,
+       d.PARTINVESTIGATIONDT AS InvestigationDate
+FROM DUPLICATEENROLLPARTICIPATION d
+LEFT JOIN AGENCY a ON a.AGENCYID = d.PARTAGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = d.PARTAGENCYID AND s.SERVICESITEID = d.PARTSERVICESITEID;
 
 -- V_PendingCertifications (a view in the product; a table here): Mapping/PendingCertificationListItemMapping.vb
 CREATE TABLE V_PendingCertifications (

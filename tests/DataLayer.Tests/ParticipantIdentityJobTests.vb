@@ -71,3 +71,31 @@ Public Class PotentialDuplicateParticipantsJobTests
     End Sub
 
 End Class
+
+''' <summary>P13 Duplicate participant investigation results (062 frmInvestigationResults by WIC ID, frmInvestigationResult:
+''' SaveInvestigationCode) over the pairs the dual enrollment run records (DUPLICATEENROLLPARTICIPATION).</summary>
+Public Class InvestigationResultsJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub APairEnrolledTwiceIsListedWithItsClinicAndTakesItsInvestigationCode()
+        For Each pair In {({"20000002", "202611"}), ({"20000003", "0"})}
+            Exec("INSERT INTO DUPLICATEENROLLPARTICIPATION (STATEWICID1, LASTNAME1, FIRSTNAME1, STATEWICID2, LASTNAME2, FIRSTNAME2, PARTICIPATIONCYM, PARTAGENCYID, PARTSERVICESITEID, PARTCYMLASTREPORTED) VALUES ('20000001', 'Lee', 'Ann', '{0}', 'Lee', 'Anne', 202611, '010', '011', {1})", pair)
+        Next
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        ' A pair whose participation was never reported (0) is left out.
+        Dim listed = agent.GetInvestigationResults("20000001").Cast(Of WIC.Participant.InvestigationResultListItem)().Single()
+        Assert.Equal({"20000002", "Central Agency", "Central Clinic"}, {listed.StateWicId2, listed.AgencyName, listed.ServiceSiteName})
+        agent.SaveInvestigationCode("20000001", "20000002", "01")
+        Dim investigated = agent.GetInvestigationResults("20000001").Cast(Of WIC.Participant.InvestigationResultListItem)().Single()
+        Assert.Equal("01", investigated.InvestigationCode)
+        Assert.Equal(Today, investigated.InvestigationDate)
+    End Sub
+
+End Class
