@@ -2028,22 +2028,6 @@ CREATE TABLE V_DUAL_PARTICIPATION (
     PaidDate datetime NULL
 );
 
--- V_ENROLLED_VS_CASELOAD_ASSIGNED (a view in the product; a table here): Mapping/ActualEnrollmentVsCaseloadAssignedListItemMapping.vb
-CREATE TABLE V_ENROLLED_VS_CASELOAD_ASSIGNED (
-    COUNTY varchar(3) NULL,
-    COUNTYDESC varchar(50) NULL,
-    SERVICESITEID varchar(3) NULL,
-    SERVICESITENAME varchar(50) NULL,
-    WICSTATUS varchar(1) NULL,
-    WICSTATUSDESC varchar(25) NULL,
-    MUNICIPALITY varchar(4) NULL,
-    MUNICIPALITYDESC varchar(35) NULL,
-    WICSTATUSOrder int NULL,
-    CASELOADASSIGNED int NULL,
-    ACTUALENROLLED int NULL,
-    PARTICIPATIONCYM int NULL
-);
-
 -- V_ENROLLMENT_CASES (a view in the product; a table here): Mapping/DualParticipationCasesListItemMapping.vb
 CREATE TABLE V_ENROLLMENT_CASES (
     AGENCYID1 varchar(3) NULL,
@@ -5334,26 +5318,6 @@ CREATE TABLE V_BF_INVENTORY_DETAIL_REPORTLISTITEMS (
     ServiceSiteName varchar(255) NULL
 );
 
--- V_BP_INVENTORY_DETAIL (a view in the product; a table here): WIC/Inventory/Mapping/BPInventoryReportListItemMapping.vb
-CREATE TABLE V_BP_INVENTORY_DETAIL (
-    ProductID int NULL,
-    AgencyID varchar(3) NULL,
-    Name varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUseCode varchar(1) NULL,
-    SubClassUseDescription varchar(135) NULL,
-    SubClassUseType varchar(1) NULL,
-    SubClassTypeDescription varchar(135) NULL,
-    TransactionDate datetime NULL,
-    UnitsConsigned int NULL,
-    UnitsIssued int NULL,
-    UnitsLoaned int NULL
-);
-
 -- V_BREASTPUMP_PENDING_RECEIPTS (a view in the product; a table here): WIC/Inventory/Mapping/BreastPumpPendingReceiptsListItemMapping.vb
 CREATE TABLE V_BREASTPUMP_PENDING_RECEIPTS (
     ManufacturerName varchar(30) NULL,
@@ -5368,31 +5332,6 @@ CREATE TABLE V_BREASTPUMP_PENDING_RECEIPTS (
     ORDERPACKAGINGQTY int NULL,
     LINEITEMQTYORDERED int NULL,
     LINEITEMQTYRECEIVED int NULL
-);
-
--- V_INVENTORY_DETAIL (a view in the product; a table here): WIC/Inventory/Mapping/InventoryReportListItemMapping.vb
-CREATE TABLE V_INVENTORY_DETAIL (
-    ProductId int NULL,
-    UnitsOrdered int NULL,
-    UnitsReceived int NULL,
-    PendingReceipt int NULL,
-    UnitsConsigned int NULL,
-    UnitsOnHand int NULL,
-    SubClass varchar(2) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUseCode varchar(1) NULL,
-    SubClassUseType varchar(1) NULL,
-    SubClassUseDescription varchar(135) NULL,
-    SubClassTypeDescription varchar(135) NULL
-);
-
--- V_INVENTORY_RECEIVED (a view in the product; a table here): WIC/Inventory/Mapping/InventoryReceivedItemMapping.vb
-CREATE TABLE V_INVENTORY_RECEIVED (
-    ProductId int NULL,
-    Quantity int NULL,
-    RECEIVEDDATE datetime NULL
 );
 
 -- V_MANUFACTURERBRAND (a view in the product; a table here): WIC/Inventory/Mapping/ManufacturerBrandListItemMapping.vb
@@ -7462,31 +7401,21 @@ CREATE TABLE V_PARTICIPANTSUMMARY_RISKFACTORS (
     Description varchar(60) NULL
 );
 
--- V_PARTICIPANT_INVESTIGATION_RESULTS (a view in the product; a table here): Mapping/InvestigationResultListItemMapping.vb
-CREATE TABLE V_PARTICIPANT_INVESTIGATION_RESULTS (
-    StateWICId1 varchar(8) NULL,
-    HouseholdId1 varchar(8) NULL,
-    LastName1 varchar(25) NULL,
-    FirstName1 varchar(20) NULL,
-    MiddleInitial1 varchar(1) NULL,
-    Gender1 varchar(1) NULL,
-    DateOfBirth1 datetime NULL,
-    StateWICID2 varchar(8) NULL,
-    HouseholdID2 varchar(8) NULL,
-    LastName2 varchar(25) NULL,
-    FirstName2 varchar(20) NULL,
-    MiddleInitial2 varchar(1) NULL,
-    Gender2 varchar(1) NULL,
-    DateOfBirth2 datetime NULL,
-    ParticipationCYM int NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    PartCYMLastReported int NULL,
-    InvestigationCode varchar(2) NULL,
-    InvestigationDate datetime NULL
-);
+-- V_PARTICIPANT_INVESTIGATION_RESULTS: Mapping/InvestigationResultListItemMapping.vb (ParticipantManager
+-- .GetInvestigationResults by the first participant's WIC ID; 062 frmInvestigationResults, Duplicate Participant
+-- Investigation Results). In the product a view: each pair of participants found enrolled twice
+-- (DUPLICATEENROLLPARTICIPATION, which SaveInvestigationCode updates) with its agency's and clinic's names.
+CREATE VIEW V_PARTICIPANT_INVESTIGATION_RESULTS AS
+SELECT d.STATEWICID1 AS StateWICId1, d.HOUSEHOLDID1 AS HouseholdId1, d.LASTNAME1 AS LastName1, d.FIRSTNAME1 AS FirstName1,
+       d.MIDDLEINITIAL1 AS MiddleInitial1, d.GENDER1 AS Gender1, d.DATEOFBIRTH1 AS DateOfBirth1, d.STATEWICID2 AS StateWICID2,
+       d.HOUSEHOLDID2 AS HouseholdID2, d.LASTNAME2 AS LastName2, d.FIRSTNAME2 AS FirstName2, d.MIDDLEINITIAL2 AS MiddleInitial2,
+       d.GENDER2 AS Gender2, d.DATEOFBIRTH2 AS DateOfBirth2, d.PARTICIPATIONCYM AS ParticipationCYM, d.PARTAGENCYID AS AgencyId,
+       a.NAME AS AgencyName, d.PARTSERVICESITEID AS ServiceSiteId, s.SERVICESITENAME AS ServiceSiteName,
+       d.PARTCYMLASTREPORTED AS PartCYMLastReported, d.PARTINVESTIGATIONCD AS InvestigationCode,
+       d.PARTINVESTIGATIONDT AS InvestigationDate
+FROM DUPLICATEENROLLPARTICIPATION d
+LEFT JOIN AGENCY a ON a.AGENCYID = d.PARTAGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = d.PARTAGENCYID AND s.SERVICESITEID = d.PARTSERVICESITEID;
 
 -- V_PendingCertifications (a view in the product; a table here): Mapping/PendingCertificationListItemMapping.vb
 CREATE TABLE V_PendingCertifications (
@@ -11151,6 +11080,41 @@ FROM USERLOCATIONROLE r
 JOIN LOCATION l ON l.LocationID = r.LOCATIONID
 JOIN USERPROFILE u ON u.USERID = r.USERID;
 
+-- V_ENROLLED_VS_CASELOAD_ASSIGNED: 044 Mapping/ActualEnrollmentVsCaseloadAssignedListItemMapping.vb
+-- (CaseLoadManager.GetEnrolledVsCaseloadAssignedItems by PARTICIPATIONCYM yyyyMM; 062 frmStateOfficeReportList's Actual
+-- Enrollment versus Caseload Assigned report). In the product a view: for each month (the last ten years to this one),
+-- the members enrolled, unduplicated (a certification in effect that month: CERTCONTACT effective before its end, ending
+-- and not terminated before its start), by their clinic, WIC category and household's county and legal municipality;
+-- and each clinic's caseload assigned by WIC category (STATUSASSIGNEDCASELOADSS, as Edit Assigned Caseload saves it) on
+-- a row of its own with the clinic's county; names from COUNTY, SERVICESITE, WICSTATUS, LEGALMUNICIPALITY.
+CREATE VIEW V_ENROLLED_VS_CASELOAD_ASSIGNED AS
+WITH RECURSIVE months(d) AS (
+    SELECT date('now', 'localtime', 'start of month', '-10 years')
+    UNION ALL SELECT date(d, '+1 month') FROM months WHERE d < date('now', 'localtime', 'start of month')),
+counts(CYM, AGENCYID, SERVICESITEID, WICSTATUS, COUNTYCD, MUNICIPALITY, ASSIGNED, ENROLLED) AS (
+    SELECT CAST(strftime('%Y%m', mo.d) AS int), mb.AGENCYID, mb.SERVICESITEID, COALESCE(c.CERTWICSTATUS, mb.WICSTATUS),
+           h.COUNTYCD, h.LEGALMUNICIPALITYID, 0, COUNT(DISTINCT mb.STATEWICID)
+    FROM months mo
+    JOIN CERTCONTACT c ON c.CERTEFFECTIVEDATE < date(mo.d, '+1 month') AND c.CERTENDDATE >= mo.d
+                      AND COALESCE(c.CERTTERMDATE, mo.d) >= mo.d
+    JOIN MEMBER mb ON mb.STATEWICID = c.STATEWICID
+    LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = mb.HOUSEHOLDID
+    GROUP BY 1, 2, 3, 4, 5, 6
+    UNION ALL
+    SELECT CAST(strftime('%Y%m', mo.d) AS int), a.AGENCYID, a.SERVICESITEID, a.WICSTATUS, s.COUNTYCD, NULL, a.ASSIGNEDCASELOAD, 0
+    FROM months mo
+    CROSS JOIN STATUSASSIGNEDCASELOADSS a
+    JOIN SERVICESITE s ON s.AGENCYID = a.AGENCYID AND s.SERVICESITEID = a.SERVICESITEID)
+SELECT r.COUNTYCD AS COUNTY, co.NAME AS COUNTYDESC, r.SERVICESITEID AS SERVICESITEID, ss.SERVICESITENAME AS SERVICESITENAME,
+       r.WICSTATUS AS WICSTATUS, ws.Description AS WICSTATUSDESC, r.MUNICIPALITY AS MUNICIPALITY, lm.NAME AS MUNICIPALITYDESC,
+       CASE r.WICSTATUS WHEN 'P' THEN 1 WHEN 'B' THEN 2 WHEN 'N' THEN 3 WHEN 'I' THEN 4 WHEN 'C' THEN 5 ELSE 6 END AS WICSTATUSOrder,
+       r.ASSIGNED AS CASELOADASSIGNED, r.ENROLLED AS ACTUALENROLLED, r.CYM AS PARTICIPATIONCYM
+FROM counts r
+LEFT JOIN COUNTY co ON co.COUNTYCD = r.COUNTYCD
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = r.AGENCYID AND ss.SERVICESITEID = r.SERVICESITEID
+LEFT JOIN WICSTATUS ws ON ws.WICSTATUS = r.WICSTATUS
+LEFT JOIN LEGALMUNICIPALITY lm ON lm.LEGALMUNICIPALITYID = r.MUNICIPALITY;
+
 -- ======== NonWicWomanList (019): outreach (non-WIC) women, and breastfeeding items issued to them (028)
 -- V_NONWICWOMANINFANTLIST: 012 Mapping/NonWicWomanInfantListItemMapping.vb (NonWicMananger.GetNonWicWomen, the
 -- outreach list's search by id, infant birth date or demographics, 019 frmNonWicWomanList.Search). In the product a
@@ -11456,6 +11420,75 @@ SELECT o.ORDERREQUESTID AS ORDERREQUESTID, o.EXTERNALVENDORID AS EXTERNALVENDORI
        v.NAME AS EXTERNALVENDORNAME, o.STATUS AS STATUS
 FROM ORDERREQUEST o
 LEFT JOIN EXTERNALVENDOR v ON v.EXTERNALVENDORID = o.EXTERNALVENDORID;
+
+-- V_BP_INVENTORY_DETAIL, V_INVENTORY_DETAIL, V_INVENTORY_RECEIVED: 051 WIC/Inventory/Mapping BPInventoryReportListItemMapping,
+-- InventoryReportListItemMapping, InventoryReceivedItemMapping (InventoryManager.GetBPInventoryReportListItems by clinic,
+-- sub class use and type and transaction dates; GetInventoryInfo by sub class; 062 frmBreastpumpIssuanceReportDialog's
+-- Breast Pump Inventory report). In the product views. V_BP_INVENTORY_DETAIL: the breast pumps' (PRODUCT.SUBCLASS 'P')
+-- movements at a clinic, a row each: consigned to the clinic's inventory location (INVENTORYCONSIGNEDTRANS), issued to a
+-- participant of the clinic (INVENTORYISSUED, the clinic as GetInventoryIssuedForProductClinic takes it, the member's),
+-- loaned from it (INVENTORYITEMHISTORY status L). V_INVENTORY_RECEIVED: each receipt of an order item (ORDERITEMRECEIVED)
+-- with its product. V_INVENTORY_DETAIL: each product with stock (INVENTORY): units ordered on orders not cancelled ('03')
+-- and received, consigned to locations, and on hand (untracked: QUANTITYINSTOCK; tracked: the items neither consigned,
+-- issued, loaned nor retired, as Manage Inventory adds them); the product named and described as in V_PRODUCTS.
+CREATE VIEW V_INVENTORY_RECEIVED AS
+SELECT oi.PRODUCTID AS ProductId, r.QUANTITY AS Quantity, r.RECEIVEDDATE AS RECEIVEDDATE
+FROM ORDERITEMRECEIVED r
+JOIN ORDERITEM oi ON oi.ORDERREQUESTID = r.ORDERREQUESTID AND oi.ORDERITEMID = r.ORDERITEMID;
+CREATE VIEW V_INVENTORY_DETAIL AS
+SELECT p.PRODUCTID AS ProductId, o.UnitsOrdered AS UnitsOrdered, o.UnitsReceived AS UnitsReceived,
+       o.UnitsOrdered - o.UnitsReceived AS PendingReceipt,
+       COALESCE((SELECT SUM(c.QUANTITY) FROM INVENTORYCONSIGNED c WHERE c.INVENTORYID = inv.INVENTORYID), 0) AS UnitsConsigned,
+       CASE WHEN inv.ISTRACKED = 'Y'
+            THEN (SELECT COUNT(*) FROM INVENTORYITEM it WHERE it.INVENTORYID = inv.INVENTORYID AND COALESCE(it.STATUS, '') NOT IN ('C', 'I', 'L', 'X'))
+            ELSE COALESCE(inv.QUANTITYINSTOCK, 0) END AS UnitsOnHand,
+       p.SUBCLASS AS SubClass, m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.SUBCLASSUSE AS SubClassUseCode, p.SUBCLASSTYPE AS SubClassUseType,
+       COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SubClassUseDescription, COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SubClassTypeDescription
+FROM INVENTORY inv
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+JOIN (SELECT p2.PRODUCTID AS PRODUCTID,
+             COALESCE((SELECT SUM(oi.QUANTITY) FROM ORDERITEM oi JOIN ORDERREQUEST o ON o.ORDERREQUESTID = oi.ORDERREQUESTID
+                       WHERE oi.PRODUCTID = p2.PRODUCTID AND COALESCE(o.STATUS, '') <> '03'), 0) AS UnitsOrdered,
+             COALESCE((SELECT SUM(r.Quantity) FROM V_INVENTORY_RECEIVED r WHERE r.ProductId = p2.PRODUCTID), 0) AS UnitsReceived
+      FROM PRODUCT p2) o ON o.PRODUCTID = p.PRODUCTID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
+CREATE VIEW V_BP_INVENTORY_DETAIL AS
+SELECT p.PRODUCTID AS ProductID, x.AGENCYID AS AgencyID, ag.NAME AS Name, x.SERVICESITEID AS ServiceSiteId,
+       ss.SERVICESITENAME AS ServiceSiteName, m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.SUBCLASSUSE AS SubClassUseCode, COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SubClassUseDescription,
+       p.SUBCLASSTYPE AS SubClassUseType, COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SubClassTypeDescription,
+       x.TransactionDate AS TransactionDate, x.UnitsConsigned AS UnitsConsigned, x.UnitsIssued AS UnitsIssued,
+       x.UnitsLoaned AS UnitsLoaned
+FROM (SELECT ct.INVENTORYID AS INVENTORYID, l.AgencyID AS AGENCYID, l.ServiceSiteID AS SERVICESITEID,
+             ct.CONSIGNEDDTTM AS TransactionDate, ct.QUANTITY AS UnitsConsigned, 0 AS UnitsIssued, 0 AS UnitsLoaned
+      FROM INVENTORYCONSIGNEDTRANS ct
+      JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = ct.INVENTORYLOCATIONID
+      JOIN LOCATION l ON l.LocationID = il.LOCATIONID
+      UNION ALL
+      SELECT ii.INVENTORYID, mb.AGENCYID, mb.SERVICESITEID, ii.ISSUEDDATE, 0, COALESCE(ii.QUANTITY, 1), 0
+      FROM INVENTORYISSUED ii
+      JOIN CUSTOMER cu ON cu.CUSTOMERID = ii.CUSTOMERID
+      JOIN MEMBER mb ON mb.STATEWICID = cu.STATEWICID
+      UNION ALL
+      SELECT h.INVENTORYID, l.AgencyID, l.ServiceSiteID, h.STATUSDATE, 0, 0, 1
+      FROM INVENTORYITEMHISTORY h
+      JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = h.INVENTORYLOCATIONID
+      JOIN LOCATION l ON l.LocationID = il.LOCATIONID
+      WHERE h.STATUS = 'L') x
+JOIN INVENTORY inv ON inv.INVENTORYID = x.INVENTORYID
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID AND p.SUBCLASS = 'P'
+LEFT JOIN AGENCY ag ON ag.AGENCYID = x.AGENCYID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = x.AGENCYID AND ss.SERVICESITEID = x.SERVICESITEID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
 
 -- P6 waiting list (062 frmWaitingListManager; 055 ParticipantManager.GetWaitingListItems / GetWaitingListActivationListItems):
 -- the two views the product has, replacing their stand-in tables. An entry is on the list while its REASONREMOVED is
