@@ -1076,6 +1076,19 @@ INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, INBOUNDFOLDER) VAL
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('FileArchivePath', 'EBT/Archive');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('QUALATIAReturnFileServiceInterval', '15');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('EBTReconciliationDaysBack', '30');
+-- The EBT processor's online gateway (052 QUALATIATransaction.SendOnlineTransaction posts to SOAPURI with the message's
+-- SOAP action; the stand-in: stubs/WicServices EbtProcessor), this state's ids with it and the device's id and token,
+-- encrypted as QUALATIATransaction decrypts them (WICDEVICE01, WICTOKEN01).
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('SOAPURI', 'http://localhost:14380/EBTProcessor');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('WicProgramID', 'ZZ');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('NIT', '010');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('ProfileNum', '001');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('DeviceID', '9ychvsHZ+p3g/WVXhU6i+w==');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('Token', 'YYZ+MDnvFTIkx17Sw0UfjQ==');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('AcctInquirySOAPAction', 'AccountInquiry');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('AcctReqSOAPAction', 'AccountSetup');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('CardHistSOAPAction', 'CardHistory');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('ResetPinSOAPAction', 'ResetBadPinCount');
 
 -- REFERENCEDICTIONARY EVENTTYPE: the types of a vendor's events and follow-up activities, one numbering (059
 -- EventsTypeEnum, FollowupActivitiesTypeEnum; 036 frmEvents and frmFollowupActivities offer them, the Event Log shows

@@ -10998,6 +10998,20 @@ CREATE TABLE GRANTEE (
     PRIMARY KEY (GRANTEEID)
 );
 
+-- EBTTRANSACTIONLOG: the log of the online messages sent to the EBT processor, one row a message, numbered max + 1, with
+-- its outcome (052 QUALATIATransaction AddTransaction / UpdateTransaction).
+CREATE TABLE EBTTRANSACTIONLOG (
+    UNIQUEMESSAGEID varchar(20) NOT NULL,
+    TRANSACTIONBEGINDATE datetime NULL,
+    USERID varchar(20) NULL,
+    HOUSEHOLDID varchar(15) NULL,
+    TRANSACTIONTYPEID int NULL,
+    TRANSACTIONENDDATE datetime NULL,
+    TRANSACTIONDURATION int NULL,
+    OUTCOMETYPEID int NULL,
+    PRIMARY KEY (UNIQUEMESSAGEID)
+);
+
 -- EBTBATCHTRANSACTIONLOG: the log of the EBT batch files sent to the processor, one row per file (052
 -- QUALATIABatchFileSequenceNumber: a batch file type's next sequence number is its highest UNIQUEMESSAGEID plus 1).
 CREATE TABLE EBTBATCHTRANSACTIONLOG (
@@ -11021,6 +11035,21 @@ CREATE TABLE EBTCONNECTIONINFO (
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (NAME)
+);
+
+-- EBTPROXYDATA: the birth dates of a household's representatives as EBT cardholders, by the member they represent and
+-- their sequence (055 EBTProxy; the web services' GetProxyData lists a household's).
+CREATE TABLE EBTPROXYDATA (
+    STATEWICID varchar(8) NOT NULL,
+    PROXYID varchar(2) NOT NULL,
+    DOB datetime NULL,
+    PHONE varchar(10) NULL,
+    HOUSEHOLDID varchar(8) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDATE datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDATE datetime NULL,
+    PRIMARY KEY (STATEWICID, PROXYID)
 );
 
 -- EBTWICACTIVITY: the EBT processor's WIC activity records, loaded from its activity file (052 JPMWICActivityImport,

@@ -74,6 +74,13 @@ Namespace Global.WicServicesStandIn
             Return xml
         End Function
 
+        ''' <summary>A value as the Translator's XML, for the callers that read a text answer with Translator.fromXML.</summary>
+        Public Function TranslatorXml(ByVal value As Object) As String
+            Dim xml As String = Nothing
+            Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(value, xml)
+            Return xml
+        End Function
+
         ''' <summary>
         ''' A value of the type from the text a caller sent: written by Translator (a business object or collection) or
         ''' as a DataSet's or a DataTable's XML (what FromObjectToXML writes the Dispatcher reads with FromXMLToObject).

@@ -49,6 +49,7 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices.CreatePseudoCertification", "CreatePsuedoCertification"},
             {"ParticipantServices.GetPregnancyByStatewicid", "GetPostpartumByStatewicid"},
             {"SystemService.IsClinicsUsedByAnotherUser", "IsClinicUsedByAnotherUser"},
+            {"SystemService.RecordStaffActivity", "RecordStaffTask"},
             {"CalendarServices.IsApptScheduledForDuration", "AppointmentsScheduledForResourceDateTimeDuration"},
             {"DirectDistributionServices.SaveGroceryListTrans", "SaveDirectDistTrans"},
             {"VendorServices.GetAllUPCsWithDI", "GetAllUPCsWithADistributionID"},

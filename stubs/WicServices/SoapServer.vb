@@ -44,6 +44,10 @@ Namespace Global.WicServicesStandIn
             Try
                 Dim request As HttpListenerRequest = context.Request
                 Dim service As String = Path.GetFileNameWithoutExtension(request.Url.AbsolutePath)
+                If service = "EBTProcessor" Then
+                    AnswerEbtProcessor(request, response)
+                    Return
+                End If
 
                 Dim user As WIC.Security.IUser = Authenticate(request.Headers("Authorization"))
                 If user Is Nothing Then
@@ -97,6 +101,26 @@ Namespace Global.WicServicesStandIn
                 Catch
                 End Try
             End Try
+        End Sub
+
+        ''' <summary>The EBT processor's gateway (EbtProcessor): plain SOAP messages, without credentials.</summary>
+        Private Sub AnswerEbtProcessor(ByVal request As HttpListenerRequest, ByVal response As HttpListenerResponse)
+            Dim answer As String
+            Using reader As New StreamReader(request.InputStream, Text.Encoding.UTF8)
+                Try
+                    answer = EbtProcessor.Answer(reader.ReadToEnd())
+                    response.StatusCode = 200
+                Catch ex As Exception
+                    Program.Log("EBTProcessor: " & ex.Message)
+                    answer = Fault(ex.Message)
+                    response.StatusCode = 500
+                End Try
+            End Using
+            Dim bytes() As Byte = Text.Encoding.UTF8.GetBytes(answer)
+            response.ContentType = "text/xml; charset=utf-8"
+            response.ContentLength64 = bytes.Length
+            response.OutputStream.Write(bytes, 0, bytes.Length)
+            response.Close()
         End Sub
 
         ''' <summary>

@@ -1,6 +1,10 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.ParticipantServices: operations of the participant service that the manager of the agent's offline branch
-' (055 ParticipantManager) holds under another name, and the program-in-use check of 007's programs window.
+' (055 ParticipantManager) holds under another name, and the program-in-use check of 007's programs window; the
+' household's EBT account as the server keeps it with the EBT processor (062 frmEBTHouseholdDemo, F7): loaded from and
+' saved to the processor (stand-in: EbtProcessor) through 055's EBTHouseholdAccount messages and 052's
+' QUALATIATransaction, the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
+' cardholders in EBTPROXYDATA (055 EBTProxy).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -24,6 +28,65 @@ Namespace Global.WicServicesStandIn.Operations
             Dim items As New WIC.Participant.ReferralContactItems()
             DBHelper.Search(WIC.Participant.Mapping.ReferralContactItemMapping.GetMappings(), items, filters)
             Return items.Count > 0
+        End Function
+
+        ''' <summary>The household's members in a household change still open with the EBT processor, as the text the folder reads.</summary>
+        Public Function GetEbtActiveHouseholdChangeStateWicIds(ByVal householdId As String) As String
+            Return Answers.TranslatorXml(If(New WIC.Participant.ParticipantManager().GetEbtActiveHouseholdChangeStateWicIds(householdId), ""))
+        End Function
+
+        ''' <summary>The household's primary (and alternate) account as the EBT processor holds it (account inquiry, 3600).</summary>
+        Public Function LoadEBTHouseholdAccount(ByVal householdID As String, ByVal computerName As String, ByVal includeAlternate As Boolean, ByVal usrClinicId As String, ByVal agencyId As String) As DataSet
+            Dim account As New WIC.Participant.EBTHouseholdAccount(New WIC.Participant.dsEBTHouseholdAccount(), computerName)
+            Dim info As Ralrivel.PrineTix.QUALATIAConnectionInfo = ConnectionInfo()
+            For Each indicator As String In If(includeAlternate, {account.PrimaryIndicator, account.AlternateIndicator}, {account.PrimaryIndicator})
+                Dim message As String = account.GetSerializedQUALATIAAccountQueryMessage(householdID, indicator, info, usrClinicId, agencyId)
+                account.DeserializeQUALATIAAccountSetupResponse(New Ralrivel.PrineTix.QUALATIATransaction().SendOnlineTransaction(message, "3600", account.UserID, computerName, info.AcctInquirySOAPAction, info, householdID)).CheckForErrors()
+            Next
+            Return account.DataSet
+        End Function
+
+        ''' <summary>
+        ''' Sends each account of the household's accounts that changed (a new account, a new card, changed demographics or
+        ''' status) to the EBT processor (account set-up, 1000) and keeps the cardholders' ids in the household.
+        ''' </summary>
+        Public Function SaveEBTHouseholdAccount(ByVal dsXML As String, ByVal clinicId As String, ByVal agencyId As String, ByVal isComplianceBuy As Boolean) As String
+            Dim data As New WIC.Participant.dsEBTHouseholdAccount()
+            data.ReadXml(New StringReader(dsXML))
+            Dim account As New WIC.Participant.EBTHouseholdAccount(data, "")
+            Dim info As Ralrivel.PrineTix.QUALATIAConnectionInfo = ConnectionInfo()
+            For Each kind As WIC.Common.Utilities.EBTHouseholdAccountActionCode In {WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, WIC.Common.Utilities.EBTHouseholdAccountActionCode.Alternate}
+                If account.HasAccountChanges(kind) Then
+                    Dim message As String = account.GetSerializedQUALATIAAccountSetupMessage(kind, info, clinicId, agencyId, isComplianceBuy, False)
+                    account.DeserializeQUALATIAAccountSetupResponse(New Ralrivel.PrineTix.QUALATIATransaction().SendOnlineTransaction(message, "1000", account.UserID, account.GetComputerName(), info.AcctReqSOAPAction, info, account.GetHouseholdID())).CheckForErrors()
+                End If
+            Next
+            account.SavePrimaryAlternateCardholderIDs()
+            Return String.Empty
+        End Function
+
+        ''' <summary>The birth dates kept for the household's representatives (EBTPROXYDATA).</summary>
+        Public Function GetProxyData(ByVal householdID As String) As DataSet
+            Dim data As New WIC.Participant.dsEBTProxy()
+            Dim command As New SqlClient.SqlCommand("SELECT STATEWICID AS StateWicID, PROXYID AS ProxySeqNumber, DOB, HOUSEHOLDID AS HouseholdId FROM EBTPROXYDATA WHERE HOUSEHOLDID = @householdId", CType(DBHelper.DatabaseConnection, SqlClient.SqlConnection))
+            command.Parameters.AddWithValue("@householdId", householdID)
+            Try
+                Call New SqlClient.SqlDataAdapter(command).Fill(data.Tables("EBTProxyData"))
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return data
+        End Function
+
+        Public Function SaveProxyDOB(ByVal stateWicID As String, ByVal proxySeqNumber As String, ByVal dateOfBirth As Date, ByVal householdId As String) As String
+            Call New WIC.Participant.EBTProxy(New WIC.Participant.dsEBTProxy()).SaveProxyDOB(stateWicID, proxySeqNumber, dateOfBirth, householdId)
+            Return String.Empty
+        End Function
+
+        Private Shared Function ConnectionInfo() As Ralrivel.PrineTix.QUALATIAConnectionInfo
+            Dim info As New Ralrivel.PrineTix.QUALATIAConnectionInfo(New Ralrivel.PrineTix.dsQUALATIAConnectionInfo())
+            info.LoadConnectionInfo()
+            Return info
         End Function
 
     End Class

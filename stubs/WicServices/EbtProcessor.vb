@@ -1,0 +1,122 @@
+' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
+' EbtProcessor: a plain stand-in of the EBT processor's online gateway, which 052 QUALATIATransaction.SendOnlineTransaction
+' posts its SOAP messages to (EBTCONNECTIONINFO's SOAPURI: this server's /EBTProcessor). It keeps the household accounts
+' it is sent, one file a household and role (the last account set-up message, transaction 1000) below its folder
+' EBTProcessor, and a line for each card it is given. It answers an account inquiry (3600) with the account kept, or
+' with return code DT75 (no account, as EBTHouseholdAccount.HasQUALATIAAccount reads it) for a household it does not
+' hold; a set-up with the account as kept; a PIN reset or a bad PIN count reset of a card it does not hold with DT74;
+' a card history (3100) with the cards given. Other messages get a SOAP fault.
+
+
+Namespace Global.WicServicesStandIn
+
+    Public NotInheritable Class EbtProcessor
+
+        Private Const Schema As String = "http://jpmc.com/cnws/schemas"
+        Private Shared ReadOnly Lock As New Object
+
+        Private Shared ReadOnly Property Folder As String
+            Get
+                Dim path As String = IO.Path.Combine(WIC.Common.Utilities.GetExecutingDirectory(), "EBTProcessor")
+                IO.Directory.CreateDirectory(path)
+                Return path
+            End Get
+        End Property
+
+        ''' <summary>The reply (a SOAP envelope) to a message's text.</summary>
+        Public Shared Function Answer(ByVal message As String) As String
+            Dim envelope As New XmlDocument() With {.PreserveWhitespace = True}
+            envelope.LoadXml(message)
+            Dim request As XmlElement = CType(envelope.GetElementsByTagName("*", Schema)(0), XmlElement)
+            SyncLock Lock
+                Select Case request.LocalName
+                    Case "ACCT_SETUP_MSG" : request = Account(request)
+                    Case "CARD_HISTORY_REQUEST" : request = CardHistory(request)
+                    Case "RESET_BAD_PIN_CNT_REQUEST"
+                        request = ReplyOf(request, "RESET_BAD_PIN_CNT_REPLY")
+                        Field(request, "RETURN_CODE").InnerText = If(HoldsCard(Field(request, "CARD_NUMBER").InnerText.Trim()), "0000", "DT74")
+                    Case Else : Throw New NotSupportedException("The EBT processor stand-in does not answer " & request.LocalName & ".")
+                End Select
+            End SyncLock
+            Return "<?xml version=""1.0"" encoding=""utf-8""?>" & SoapServer.Envelope(request.OuterXml)
+        End Function
+
+        ''' <summary>An account set-up, update, PIN reset or inquiry: the account kept for the household and role.</summary>
+        Private Shared Function Account(ByVal request As XmlElement) As XmlElement
+            Dim household As String = Field(request, "RECIPIENT_NUMBER").InnerText.Trim()
+            Dim file As String = IO.Path.Combine(Folder, household & "_" & Field(request, "PRIMARY_ALTERNATE_IND").InnerText & ".xml")
+            Dim kept As XmlElement = Nothing
+            If IO.File.Exists(file) Then
+                Dim document As New XmlDocument() With {.PreserveWhitespace = True}
+                document.Load(file)
+                kept = CType(request.OwnerDocument.ImportNode(document.DocumentElement, True), XmlElement)
+            End If
+            Dim code As String = "0000"
+            If Field(request, "TRANCODE").InnerText = "3600" Then
+                If kept Is Nothing Then code = "DT75" Else request = kept
+            ElseIf Field(request, "ACTION_CODE").InnerText = "16" Then
+                ' A PIN reset of the card the account holds.
+                If kept Is Nothing OrElse Field(kept, "CARD_NUMBER").InnerText.Trim() <> Field(request, "CARD_NUMBER").InnerText.Trim() Then code = "DT74" Else request = kept
+            Else
+                Dim card As String = Field(request, "CARD_NUMBER").InnerText.Trim()
+                Dim keptCard As String = If(kept Is Nothing, "", Field(kept, "CARD_NUMBER").InnerText.Trim())
+                If card = "" Then
+                    Field(request, "CARD_NUMBER").InnerText = keptCard
+                ElseIf card <> keptCard Then
+                    IO.File.AppendAllText(IO.Path.Combine(Folder, household & "_cards.txt"), String.Join("|", Field(request, "PRIMARY_ALTERNATE_IND").InnerText, card, Date.Today.ToString("yyyyMMdd"), If(keptCard = "", "01", "02")) & vbLf)
+                End If
+                IO.File.WriteAllText(file, request.OuterXml)
+            End If
+            Field(request, "RETURN_CODE").InnerText = code
+            Field(request, "CARD_STATUS").InnerText = If(code = "0000" AndAlso Field(request, "CARD_NUMBER").InnerText.Trim() <> "" AndAlso Field(request, "CARDHOLDER_ACCESS").InnerText <> "5", "01", "")
+            Return request
+        End Function
+
+        ''' <summary>The cards given to the household's primary (or alternate) cardholder, the latest active.</summary>
+        Private Shared Function CardHistory(ByVal request As XmlElement) As XmlElement
+            Dim reply As XmlElement = ReplyOf(request, "CARD_HISTORY_REPLY")
+            Dim household As String = Field(request, "RECIPIENT_NUMBER").InnerText.Trim()
+            Dim file As String = IO.Path.Combine(Folder, household & "_cards.txt")
+            Dim cards As New List(Of String())
+            If IO.File.Exists(file) Then
+                For Each line As String In IO.File.ReadAllLines(file)
+                    Dim card() As String = line.Split("|"c)
+                    If card(0) = Field(request, "PRI_ALT_IND").InnerText Then cards.Add(card)
+                Next
+            End If
+            For i As Integer = 0 To cards.Count - 1
+                Dim entry As XmlElement = CType(reply.AppendChild(reply.OwnerDocument.CreateElement("HISTORY_ENTRY", Schema)), XmlElement)
+                Field(entry, "CARD_NUMBER").InnerText = cards(i)(1)
+                Field(entry, "CARD_STATUS").InnerText = If(i = cards.Count - 1, "01", "02")
+                Field(entry, "ACTION_DATE").InnerText = cards(i)(2)
+                Field(entry, "ACTION_CODE").InnerText = cards(i)(3)
+                Field(entry, "CARD_PRI_ALT").InnerText = cards(i)(0)
+            Next
+            Field(Field(reply, "ROW_INFO"), "CONTINUATION_IND").InnerText = "0"
+            Field(reply, "RETURN_CODE").InnerText = "0000"
+            Return reply
+        End Function
+
+        Private Shared Function HoldsCard(ByVal card As String) As Boolean
+            Return card <> "" AndAlso IO.Directory.GetFiles(Folder, "*_cards.txt").Any(Function(f) IO.File.ReadAllLines(f).Any(Function(l) l.Split("|"c)(1) = card))
+        End Function
+
+        ''' <summary>The request's fields under the reply's name.</summary>
+        Private Shared Function ReplyOf(ByVal request As XmlElement, ByVal name As String) As XmlElement
+            Dim element As XmlElement = request.OwnerDocument.CreateElement(name, Schema)
+            While request.HasChildNodes
+                element.AppendChild(request.FirstChild)
+            End While
+            Return element
+        End Function
+
+        ''' <summary>A field of a message, added empty when the message has none.</summary>
+        Private Shared Function Field(ByVal message As XmlElement, ByVal name As String) As XmlElement
+            Dim element As XmlElement = message.Item(name, Schema)
+            If element Is Nothing Then element = CType(message.AppendChild(message.OwnerDocument.CreateElement(name, Schema)), XmlElement)
+            Return element
+        End Function
+
+    End Class
+
+End Namespace
