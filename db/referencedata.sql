@@ -819,6 +819,9 @@ INSERT INTO INCOMEELIGIBILITYAMOUNT (FISCALYEAR, HOUSEHOLDSIZE, ANNUALAMOUNT, MO
 -- the Medicaid id field's length from it when the folder opens).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('ST_DFMEDICAIDIDLENG', 'MED', '10', 1, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('GENDER', 'F', 'Female', 1, 'Y', 'Y', 'N');
+-- The statuses of an EBT card that the processor's card history gives (055 EBTCardHistory, 062 frmEBTCardHistory).
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTCardStatus', '01', 'Activated', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTCardStatus', '02', 'Replaced', 2, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('GENDER', 'M', 'Male', 2, 'Y', 'Y', 'N');
 -- The health information of a certification (F2: 062 ctlHealthInformation): the amount of breastfeeding ('4' none, as
 -- the risk factors read it), why breastfeeding stopped, smoking in the home and daily TV/video viewing.

@@ -5,7 +5,8 @@
 ' EBTProcessor, and a line for each card it is given. It answers an account inquiry (3600) with the account kept, or
 ' with return code DT75 (no account, as EBTHouseholdAccount.HasQUALATIAAccount reads it) for a household it does not
 ' hold; a set-up with the account as kept; a PIN reset or a bad PIN count reset of a card it does not hold with DT74;
-' a card history (3100) with the cards given. Other messages get a SOAP fault.
+' a card history (3100) with the cards given (created 0003, replacing an earlier 0503; the latest active, status 01,
+' the earlier 02). Other messages get a SOAP fault.
 
 
 Namespace Global.WicServicesStandIn
@@ -63,7 +64,7 @@ Namespace Global.WicServicesStandIn
                 If card = "" Then
                     Field(request, "CARD_NUMBER").InnerText = keptCard
                 ElseIf card <> keptCard Then
-                    IO.File.AppendAllText(IO.Path.Combine(Folder, household & "_cards.txt"), String.Join("|", Field(request, "PRIMARY_ALTERNATE_IND").InnerText, card, Date.Today.ToString("yyyyMMdd"), If(keptCard = "", "01", "02")) & vbLf)
+                    IO.File.AppendAllText(IO.Path.Combine(Folder, household & "_cards.txt"), String.Join("|", Field(request, "PRIMARY_ALTERNATE_IND").InnerText, card, Date.Today.ToString("yyyyMMdd"), If(keptCard = "", "0003", "0503")) & vbLf)
                 End If
                 IO.File.WriteAllText(file, request.OuterXml)
             End If
@@ -75,13 +76,12 @@ Namespace Global.WicServicesStandIn
         ''' <summary>The cards given to the household's primary (or alternate) cardholder, the latest active.</summary>
         Private Shared Function CardHistory(ByVal request As XmlElement) As XmlElement
             Dim reply As XmlElement = ReplyOf(request, "CARD_HISTORY_REPLY")
-            Dim household As String = Field(request, "RECIPIENT_NUMBER").InnerText.Trim()
-            Dim file As String = IO.Path.Combine(Folder, household & "_cards.txt")
+            Dim file As String = IO.Path.Combine(Folder, Field(reply, "RECIPIENT_NUMBER").InnerText.Trim() & "_cards.txt")
             Dim cards As New List(Of String())
             If IO.File.Exists(file) Then
                 For Each line As String In IO.File.ReadAllLines(file)
                     Dim card() As String = line.Split("|"c)
-                    If card(0) = Field(request, "PRI_ALT_IND").InnerText Then cards.Add(card)
+                    If card(0) = Field(reply, "PRI_ALT_IND").InnerText Then cards.Add(card)
                 Next
             End If
             For i As Integer = 0 To cards.Count - 1

@@ -3,7 +3,7 @@
 ' (055 ParticipantManager) holds under another name, and the program-in-use check of 007's programs window; the
 ' household's EBT account as the server keeps it with the EBT processor (062 frmEBTHouseholdDemo, F7): loaded from and
 ' saved to the processor (stand-in: EbtProcessor) through 055's EBTHouseholdAccount messages and 052's
-' QUALATIATransaction, the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
+' QUALATIATransaction (and the cards' history and bad PIN count), the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
 ' cardholders in EBTPROXYDATA (055 EBTProxy).
 
 Namespace Global.WicServicesStandIn.Operations
@@ -62,6 +62,29 @@ Namespace Global.WicServicesStandIn.Operations
                 End If
             Next
             account.SavePrimaryAlternateCardholderIDs()
+            Return String.Empty
+        End Function
+
+        ''' <summary>The cards the EBT processor gave the household's primary (and alternate) cardholder (card history, 3100).</summary>
+        Public Function GetEBTCardHistory(ByVal UserID As String, ByVal ComputerName As String, ByVal HouseHoldID As String, ByVal GetAlternateCards As Boolean, ByVal clinicId As String, ByVal agencyId As String) As DataSet
+            Dim history As New WIC.Participant.EBTCardHistory(New WIC.Participant.dsEBTCardHistory(), ComputerName)
+            Dim info As Ralrivel.PrineTix.QUALATIAConnectionInfo = ConnectionInfo()
+            For Each indicator As String In If(GetAlternateCards, {WIC.Participant.EBTCardHistory.PrimaryCode, WIC.Participant.EBTCardHistory.AlternateCode}, {WIC.Participant.EBTCardHistory.PrimaryCode})
+                history.RowInfo = Nothing
+                Do
+                    Dim message As String = history.GetSerializedRequest(HouseHoldID, indicator, info, clinicId, agencyId, ComputerName)
+                    history.DeserializeResponse(New Ralrivel.PrineTix.QUALATIATransaction().SendOnlineTransaction(message, "3100", UserID, ComputerName, info.CardHistSOAPAction, info, HouseHoldID)).CheckForErrors()
+                Loop Until history.RowInfo.CONTINUATION_IND = "0"
+            Next
+            Return history.CardHistoryDataset
+        End Function
+
+        ''' <summary>Resets the count of bad PINs entered with a card at the EBT processor (3500).</summary>
+        Public Function EbtResetBadPinCount(ByVal panNumber As String, ByVal computerName As String, ByVal clinicId As String, ByVal agencyId As String) As String
+            Dim reset As New WIC.Participant.EBTResetBadPinCount(New WIC.Participant.dsResetBadPinCount(), computerName)
+            Dim info As Ralrivel.PrineTix.QUALATIAConnectionInfo = ConnectionInfo()
+            Dim message As String = reset.GetSerializedQUALATIAResetBadPinCountMessage(info.WICProgramID, panNumber, info, clinicId, agencyId)
+            reset.DeserializeQUALATIAResetBadPinCountMessage(New Ralrivel.PrineTix.QUALATIATransaction().SendOnlineTransaction(message, "3500", reset.UserID, computerName, info.ResetPinSOAPAction, info)).CheckForErrors()
             Return String.Empty
         End Function
 
