@@ -3317,6 +3317,41 @@ CREATE TABLE V_DIRECTDIST_VIEW_DIST_HISTORY (
     TOTALPRICE decimal(18,2) NULL
 );
 
+-- DirectDistributionInventory: Inventory.vb (Save, LoadCVBKeys), the CVB inventory's receipts and adjustments by batch
+CREATE TABLE DirectDistributionInventory (
+    KeyIndex int NOT NULL,
+    LocationID int NULL,
+    BatchID int NULL,
+    TransactionTypeID varchar(2) NULL,
+    TransactionDate datetime NULL,
+    Quantity decimal(18,2) NULL,
+    UpcCD varchar(20) NULL,
+    Price decimal(18,2) NULL,
+    PricePerQuantity decimal(18,4) NULL,
+    IsEmpty varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (KeyIndex)
+);
+
+-- DirectDistributionTransactionType: the CVB inventory's transaction types (dsInventory.TransactionTypes, Inventory.vb's codes)
+CREATE TABLE DirectDistributionTransactionType (
+    TransactionTypeID varchar(2) NOT NULL,
+    TransactionType varchar(30) NULL,
+    SortOrder int NULL,
+    Active varchar(1) NULL,
+    PRIMARY KEY (TransactionTypeID)
+);
+
+-- TEMPFOODINSTRUMENTITEMREDEEMEDCONSIGNMENT: RedeemedFoodItems.SaveRedeemedItems locks it while it takes redeemed item ids
+CREATE TABLE TEMPFOODINSTRUMENTITEMREDEEMEDCONSIGNMENT (
+    MachineId varchar(100) NOT NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MachineId)
+);
+
 -- ======== 049_WICFinancialManagement
 
 -- ACCOUNTINGPERIOD: Mapping/AccountingPeriodMapping.vb

@@ -1,6 +1,6 @@
 Imports WIC.ServiceAgents
 
-''' <summary>DirectDistribution's counter configuration (D1) and reports (D3) as 001's windows and 062's food center report call the direct-distribution service, on the web services stand-in.</summary>
+''' <summary>DirectDistribution's redemption and counter configuration (D1), CVB inventory (D2) and reports (D3) as 001's windows and 062's food center report call the direct-distribution service, on the web services stand-in.</summary>
 Public Class DirectDistributionJobTests
     Implements IClassFixture(Of WebServicesStandIn)
 
@@ -38,6 +38,50 @@ Public Class DirectDistributionJobTests
         saved.ReadXml(New IO.StringReader(ServiceInstance.DirectDistributionServices.GetSystemConfiguration()))
         Dim row = saved.DirectDistributionConfiguration.Rows.Cast(Of WIC.DirectDistribution.dsSystemConfiguration.DirectDistributionConfigurationRow)().Single()
         Assert.Equal({"Counter", "PC01", "COM1"}, {row.AppName, row.ComputerName, row.ScaleCommPort})
+    End Sub
+
+    <Fact>
+    Public Sub ACheckoutRedeemsTheItemsOfTheFoodInstrumentAndLeavesTheRest()
+        Dim upcs As New WIC.DirectDistribution.dsRedeemedFoodItems()
+        upcs.ReadXml(New IO.StringReader(ServiceInstance.DirectDistributionServices.LoadDirectDistributionActiveUpcs()))
+        Dim items As New WIC.DirectDistribution.RedeemedFoodItems(upcs)
+        items.InsertRedeemedItemsRow(1, 70002, 2, "11110000201")
+        Dim xml As String = ""
+        Call New WIC.Common.DataSetTranslator().WriteXMLResponse(CObj(items.DataSet), xml, "", "")
+
+        ServiceInstance.DirectDistributionServices.SaveDirectDistributionRedeemedFoodItems(xml)
+
+        Dim balance As New WIC.DirectDistribution.dsFoodInstrumentBalance()
+        balance.ReadXml(New IO.StringReader(ServiceInstance.DirectDistributionServices.LoadDirectDistributionFoodInstrumentItems(70002)))
+        Dim milk = balance.FoodInstrumentItems.FindByFoodInstrumentIDDistributionItemID(70002, 201)
+        Assert.Equal({2.0, 1.0}, {milk.RedeemedQty, milk.AvailableQty})
+    End Sub
+
+    <Fact>
+    Public Sub CVBInventoryReceivedAndThenAdjustedLeavesWhatIsLeftOfTheBatch()
+        Dim inventory As New WIC.DirectDistribution.Inventory(LoadActiveInventory(2))
+        inventory.LocationID = 2
+        inventory.ReceiveInventory("4011", Today, 10, 5)
+        SaveInventory(inventory)
+        inventory = New WIC.DirectDistribution.Inventory(LoadActiveInventory(2))
+        inventory.AdjustInventory("4011", inventory.AsLost, Today, 4)
+        SaveInventory(inventory)
+
+        Dim saved As New WIC.DirectDistribution.Inventory(LoadActiveInventory(2))
+        Assert.Equal(6.0, saved.GetAvailableUPCQuantityByLocation("4011", 2))
+        Assert.Equal("Bananas", saved.Dataset.CVBInventory.Rows.Cast(Of WIC.DirectDistribution.dsInventory.CVBInventoryRow)().First().UpcDescription)
+    End Sub
+
+    Private Shared Function LoadActiveInventory(ByVal locationId As Integer) As WIC.DirectDistribution.dsInventory
+        Dim data As New WIC.DirectDistribution.dsInventory()
+        data.ReadXml(New IO.StringReader(ServiceInstance.DirectDistributionServices.LoadCVBActiveInventory(locationId)))
+        Return data
+    End Function
+
+    Private Shared Sub SaveInventory(ByVal inventory As WIC.DirectDistribution.Inventory)
+        Dim xml As String = ""
+        Call New WIC.Common.DataSetTranslator().WriteXMLResponse(CObj(inventory.Dataset), xml, "", "")
+        ServiceInstance.DirectDistributionServices.SaveCVBInventory(xml)
     End Sub
 
 End Class
