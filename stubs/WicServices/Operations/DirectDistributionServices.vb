@@ -4,7 +4,7 @@
 ' database through 048's classes: the food distributed (DIRFoodDistributionManager, which fills a DataSet given to it),
 ' the counter's system configuration (the rows SystemConfiguration saves, and their saving), the redemption at the
 ' counter (frmRedemption: a household's food instruments, an instrument's items with what is redeemed of them, the active
-' UPCs; RedeemedFoodItems saves a checkout) and the CVB inventory of an inventory location (InventoryManager; Inventory
+' UPCs; RedeemedFoodItems saves a checkout; frmViewHistory: a participant's distributions) and the CVB inventory of an inventory location (InventoryManager; Inventory
 ' saves its receipts and adjustments).
 
 Imports WIC.DirectDistribution
@@ -59,6 +59,21 @@ Namespace Global.WicServicesStandIn.Operations
                  "ON r.FOODINSTRUMENTID = i.FOODINSTRUMENTID AND r.DISTRIBUTIONITEMID = i.DISTRIBUTIONITEMID " &
                  "LEFT JOIN FOODDISTRIBUTIONITEM d ON d.DISTRIBUTIONITEMID = i.DISTRIBUTIONITEMID LEFT JOIN V_DIRECTDIST_GROCERY_LIST g ON g.SERIALNO = f.SERIALNO " &
                  "WHERE i.FOODINSTRUMENTID = @p0", foodInstrumentID)
+            Return data
+        End Function
+
+        ''' <summary>001 frmViewHistory: each distribution of the participant's food instruments, with what was redeemed of the item before it and what it left.</summary>
+        Public Function LoadFoodInstrumentItemsHistory(ByVal stateWicID As String) As DataSet
+            Dim data As New dsFoodInstrumentHistory()
+            Fill(data.FoodInstrumentItemsHistory, "SELECT r.FOODINSTRUMENTID AS FoodInstrumentID, f.SERIALNO AS SerialNo, r.DISTRIBUTIONITEMID AS DistributionItemID, d.DESCRIPTION AS Description, " &
+                 "i.ITEMQUANTITY AS IssuedQty, r.REDEEMEDQUANTITY AS RedeemedQty, ' ' AS Flag, i.ITEMQUANTITY - p.Redeemed - r.REDEEMEDQUANTITY AS AvailableQty, r.PURCHASEDATE AS PurchaseDate, " &
+                 "p.Redeemed AS PrevRedeemedQty, r.INVENTORYLOCATIONID AS InventoryLocationID, l.NAME AS InventoryLocationName, r.CREATEUSERID AS UserID " &
+                 "FROM FOODINSTRUMENTITEMREDEEMED r JOIN FOODINSTRUMENT f ON f.FOODINSTRUMENTID = r.FOODINSTRUMENTID JOIN V_DIRECTDIST_GROCERY_LIST g ON g.SERIALNO = f.SERIALNO " &
+                 "JOIN (SELECT x.REDEEMEDITEMID, ISNULL(SUM(y.REDEEMEDQUANTITY), 0) AS Redeemed FROM FOODINSTRUMENTITEMREDEEMED x LEFT JOIN FOODINSTRUMENTITEMREDEEMED y " &
+                 "ON y.FOODINSTRUMENTID = x.FOODINSTRUMENTID AND y.DISTRIBUTIONITEMID = x.DISTRIBUTIONITEMID AND y.REDEEMEDITEMID < x.REDEEMEDITEMID GROUP BY x.REDEEMEDITEMID) p ON p.REDEEMEDITEMID = r.REDEEMEDITEMID " &
+                 "LEFT JOIN FOODINSTRUMENTITEM i ON i.FOODINSTRUMENTID = r.FOODINSTRUMENTID AND i.DISTRIBUTIONITEMID = r.DISTRIBUTIONITEMID " &
+                 "LEFT JOIN FOODDISTRIBUTIONITEM d ON d.DISTRIBUTIONITEMID = r.DISTRIBUTIONITEMID LEFT JOIN INVENTORYLOCATION l ON l.INVENTORYLOCATIONID = r.INVENTORYLOCATIONID " &
+                 "WHERE g.STATEWICID = @p0", stateWicID)
             Return data
         End Function
 
