@@ -106,11 +106,11 @@ Namespace Global.WicServicesStandIn.Operations
             Return LoadCVBInventory(LocactionId, Nothing)
         End Function
 
-        ''' <summary>001 InventoryManager: the CVB receipts and adjustments saved (Inventory.Save), with their keys and batches.</summary>
+        ''' <summary>001 InventoryManager: the CVB receipts and adjustments saved (Inventory.Save); the location's open batches read back.</summary>
         Public Function SaveCVBInventory(ByVal dsXml As dsInventory) As DataSet
             Dim inventory As New Inventory(dsXml)
             inventory.Save()
-            Return inventory.Dataset
+            Return LoadCVBInventory(inventory.LocationID, "N")
         End Function
 
         ''' <summary>A location's CVB inventory (only the rows whose IsEmpty is given, where given), its transaction types, the CVB UPCs it may stock and the allowable UPCs.</summary>
