@@ -380,6 +380,14 @@ Protected Overrides Sub OnLeave(ByVal e As System.EventArgs)
     End Try
 End Sub
 
+Protected Overrides Sub OnEnter(ByVal e As System.EventArgs)
+    ' A read-only grid adds no row. Mono's DataGrid, entered, edits the cell of the new row its list allows, also where
+    ' a read-only grid of an empty list shows none (it has no such cell): its list allows none then.
+    Dim view As DataView = TryCast(If(ListManager Is Nothing, Nothing, ListManager.List), DataView)
+    If [ReadOnly] AndAlso view IsNot Nothing AndAlso view.Count = 0 Then view.AllowNew = False
+    MyBase.OnEnter(e)
+End Sub
+
 Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
     Try
         ' Also reapplied before each paint; exceptions from painting are discarded.

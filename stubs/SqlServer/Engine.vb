@@ -340,7 +340,17 @@ Friend Class Engine
         If sql.TrimStart().StartsWith("CREATE", StringComparison.OrdinalIgnoreCase) Then textColumns = Nothing   ' SELECT ... INTO
         If TSql.FirstWord(toks) = "CREATE" OrElse TSql.FirstWord(toks) = "DROP" OrElse TSql.FirstWord(toks) = "ALTER" Then viewBits = Nothing
         Using cmd = MakeCommand(sql, toks, sc)
-            Using r = Sqlite(Function() cmd.ExecuteReader())
+            Dim r As SqliteDataReader
+            Try
+                r = cmd.ExecuteReader()
+            Catch ex As SqliteException When ex.Message.Contains("ambiguous column name: ")
+                ' a column named alone in a join's ON condition, which SQL Server reads in the tables joined so far
+                Dim column As String = ex.Message.Substring(ex.Message.IndexOf("ambiguous column name: ") + 23).Trim()
+                toks = New List(Of Tok)(toks)
+                If Not TSql.QualifyJoinColumn(toks, column, AddressOf HasColumn) Then Throw Translate(ex)
+                Return Fetch(toks, sc, cols, affected)
+            End Try
+            Using r
                 Dim n As Integer = r.FieldCount
                 affected = r.RecordsAffected
                 If n = 0 Then
@@ -379,6 +389,14 @@ Friend Class Engine
             End Using
         End Using
         Return rows
+    End Function
+
+    Private Function HasColumn(ByVal table As String, ByVal column As String) As Boolean
+        Using cmd As New SqliteCommand("SELECT COUNT(*) FROM pragma_table_info(@t) WHERE name = @c COLLATE NOCASE", Conn)
+            cmd.Parameters.Add(New SqliteParameter("@t", table))
+            cmd.Parameters.Add(New SqliteParameter("@c", column))
+            Return CLng(cmd.ExecuteScalar()) > 0
+        End Using
     End Function
 
     ''' <summary>The names of the columns a query's own select list, or a view it reads, writes CAST(... AS bit).</summary>

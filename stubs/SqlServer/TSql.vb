@@ -715,6 +715,44 @@ Friend Module TSql
         Return True
     End Function
 
+    ''' <summary>
+    ''' SQL Server reads a column named alone in a join's ON condition in the tables joined so far, SQLite in the whole
+    ''' FROM clause (where another table has it too, it is ambiguous there): the column is named by the latest of the
+    ''' tables joined so far that has it (hasColumn: table, column). False where none is named so.
+    ''' </summary>
+    Public Function QualifyJoinColumn(ByVal L As List(Of Tok), ByVal column As String, ByVal hasColumn As Func(Of String, String, Boolean)) As Boolean
+        Dim joined As New List(Of KeyValuePair(Of String, String))   ' each table so far and the name it goes by
+        Dim inOn As Boolean = False, changed As Boolean = False
+        Dim i As Integer = 0
+        While i < L.Count
+            If L(i).Isw("FROM", "JOIN") Then
+                If L(i).Isw("FROM") Then joined.Clear()
+                inOn = False
+                Dim t As Integer = NextSig(L, i)
+                If t < L.Count AndAlso L(t).IsName Then
+                    Dim a As Integer = NextSig(L, t)
+                    If a < L.Count AndAlso L(a).Isw("AS") Then a = NextSig(L, a)
+                    Dim hasAlias As Boolean = a < L.Count AndAlso L(a).IsName AndAlso Not L(a).Isw("ON", "WHERE", "LEFT", "RIGHT", "INNER", "OUTER", "FULL", "CROSS", "JOIN", "GROUP", "ORDER")
+                    joined.Add(New KeyValuePair(Of String, String)(L(t).Name, If(hasAlias, L(a).Name, L(t).Name)))
+                End If
+            ElseIf L(i).Isw("ON") Then
+                inOn = True
+            ElseIf L(i).Isw("WHERE", "GROUP", "ORDER") Then
+                inOn = False
+            ElseIf inOn AndAlso L(i).IsName AndAlso L(i).Name.Equals(column, StringComparison.OrdinalIgnoreCase) AndAlso
+                    Not (PrevSig(L, i) >= 0 AndAlso L(PrevSig(L, i)).Kind = TK.Dot) AndAlso Not (NextSig(L, i) < L.Count AndAlso L(NextSig(L, i)).Kind = TK.Dot) Then
+                Dim owner = joined.LastOrDefault(Function(j) hasColumn(j.Key, column))
+                If owner.Value IsNot Nothing Then
+                    L.InsertRange(i, {New Tok(TK.Quoted, """" & owner.Value & """"), New Tok(TK.Dot, ".")})
+                    changed = True
+                    i += 2
+                End If
+            End If
+            i += 1
+        End While
+        Return changed
+    End Function
+
     ''' <summary>The table of the FROM list at f that is named, or aliased, aliasName (first and last: where it stands, with its alias); Nothing where none is.</summary>
     Private Function FromTable(ByVal L As List(Of Tok), ByVal f As Integer, ByVal aliasName As String, Optional ByRef first As Integer = 0, Optional ByRef last As Integer = 0) As List(Of Tok)
         Dim table As List(Of Tok) = Nothing

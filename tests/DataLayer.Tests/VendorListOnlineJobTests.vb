@@ -137,4 +137,23 @@ Public Class VendorListOnlineJobTests
         Assert.Contains(criteria.Cast(Of HighRiskCriteria)(), Function(c) c.Tip = "TOT")
     End Sub
 
+    ''' <summary>
+    ''' V12: Maintain Corporate Parents lists each parent with its mailing address (frmCorporateParents reads the table's
+    ''' MailingZipCode and the rest by name).
+    ''' </summary>
+    <Fact>
+    Public Sub CorporateParentsAreListedWithTheirMailingAddress()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO CORPORATEPARENT (CORPORATEPARENTID, NAME, TELEPHONE, FEDERALTAXNUMBER) VALUES (71, 'Harbor Foods', '6175550142', '041234567')")
+        central.ExecuteNonQuery("INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode) VALUES (71, '12 Harbor Street', 'Capital City', 'ZZ', '990011234')")
+        central.ExecuteNonQuery("INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (71, 'CorpPrnt', '71', 71, 'Mail', 'Y')")
+
+        Dim parents As New DataTable
+        parents.ReadXml(New IO.StringReader(ServiceInstance.VendorServices().GetCorporateParentsDataTable()))
+
+        Dim parent = parents.Select("CorporateParentID = 71").Single()
+        Assert.Equal("990011234", parent("MailingZipCode"))
+        Assert.Equal("12 Harbor Street", parent("MailingAddress"))
+    End Sub
+
 End Class

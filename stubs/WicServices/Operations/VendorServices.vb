@@ -1,13 +1,30 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.VendorServices: operations of the vendor service that neither 057's VendorService nor 059's VendorManager
 ' holds, written from their callers (the vendor windows of 040, 036 and 064), doing their work on the central
-' database through the vendor manager.
+' database through the vendor manager; the corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT.
 
 Imports DRALENIA.BPDS.DataAccess
 
 Namespace Global.WicServicesStandIn.Operations
 
     Public Class VendorServices
+        Inherits WIC.Common.BusinessManagerBase
+
+        ''' <summary>
+        ''' The corporate parents as one table, by name (064 frmCorporateParents lists and formats each one's name, mailing
+        ''' address, city, state and ZIP code, telephone and federal tax number, and opens one by its CorporateParentID).
+        ''' </summary>
+        Public Function GetCorporateParentsDataTable() As DataTable
+            Dim parents As New DataTable("CorporateParents")
+            Try
+                DBHelper.FillTable("SELECT CORPORATEPARENTID AS CorporateParentID, COALESCE(NAME, '') AS Name, COALESCE(MAILINGADDRESS1, '') AS MailingAddress, " &
+                    "COALESCE(MAILINGCITY, '') AS MailingCity, COALESCE(MAILINGSTATECD, '') AS MailingStateCode, COALESCE(MAILINGZIPCODE, '') AS MailingZipCode, " &
+                    "COALESCE(TELEPHONE, '') AS Telephone, COALESCE(FEDERALTAXNUMBER, '') AS FederalTaxNumber FROM V_CORPORATEPARENT ORDER BY NAME", parents)
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return parents
+        End Function
 
         ''' <summary>
         ''' The vendors a group training is scheduled for (040 frmScheduleGroupTraining), by vendor id, store types,
