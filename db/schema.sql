@@ -8506,9 +8506,11 @@ CREATE TABLE HEARING (
 
 -- HighRiskAnalysisResults: Mapping/HighRiskAnalysisResultsMapping.vb
 CREATE TABLE HighRiskAnalysisResults (
-    HighRiskAnalysisResultsID int NOT NULL,
+    HighRiskAnalysisResultsID int IDENTITY(1,1) NOT NULL,
     VendorID varchar(6) NULL,
     AnalysisDate datetime NULL,
+    StartDate datetime NULL,
+    EndDate datetime NULL,
     HighRiskScore varchar(1) NULL,
     TipAnalysis varchar(1) NULL,
     FiscalYear varchar(4) NULL,
@@ -8521,14 +8523,19 @@ CREATE TABLE HighRiskAnalysisResults (
 
 -- HighRiskAnalysisResultsDetails: Mapping/HighRiskAnalysisResultsDetailsMapping.vb
 CREATE TABLE HighRiskAnalysisResultsDetails (
-    HighRiskAnalysisResultsDetailsID int NOT NULL,
+    HighRiskAnalysisResultsDetailsID int IDENTITY(1,1) NOT NULL,
     HighRiskAnalysisResultsID int NULL,
+    HighRiskCriteriaID int NULL,
     AutoAssign varchar(1) NULL,
     Operator varchar(10) NULL,
     Value decimal(18,2) NULL,
     Factor decimal(18,2) NULL,
     Include varchar(1) NULL,
     RiskScore decimal(18,2) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
     PRIMARY KEY (HighRiskAnalysisResultsDetailsID)
 );
 
@@ -8548,6 +8555,26 @@ CREATE TABLE HighRiskCriteria (
     ValueFormat varchar(20) NULL,
     DefaultValue decimal(18,2) NULL,
     PRIMARY KEY (HighRiskCriteriaID)
+);
+
+-- HighRiskFiscalYearCriteria: the high-risk criteria a fiscal year's analysis was saved with (uspPreserveHighRiskFiscalYearCriteria,
+-- read back by uspGetHighRiskFiscalYearCriteria).
+CREATE TABLE HighRiskFiscalYearCriteria (
+    FiscalYear varchar(4) NOT NULL,
+    HighRiskCriteriaID int NOT NULL,
+    Name varchar(100) NULL,
+    AutoAssign varchar(1) NULL,
+    Operator varchar(10) NULL,
+    Value decimal(18,2) NULL,
+    Tip varchar(4) NULL,
+    Factor decimal(18,2) NULL,
+    Include varchar(1) NULL,
+    SortOrder int NULL,
+    Description varchar(1000) NULL,
+    Description2 varchar(200) NULL,
+    ValueFormat varchar(20) NULL,
+    DefaultValue decimal(18,2) NULL,
+    PRIMARY KEY (FiscalYear, HighRiskCriteriaID)
 );
 
 -- HighRiskCriteriaVendorManualSet: Mapping/HighRiskCriteriaVendorManualSetMapping.vb

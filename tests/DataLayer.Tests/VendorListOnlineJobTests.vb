@@ -156,4 +156,26 @@ Public Class VendorListOnlineJobTests
         Assert.Equal("12 Harbor Street", parent("MailingAddress"))
     End Sub
 
+    ''' <summary>
+    ''' V9: High Risk Analysis saves a fiscal year's results (Save Analysis Results: a vendor's value of each criterion) and
+    ''' lists the year among those saved.
+    ''' </summary>
+    <Fact>
+    Public Sub AHighRiskAnalysisIsSavedForItsFiscalYear()
+        Dim central = mServices.NewCentralHelper()
+        Dim results As New dsHighRiskAnalysisResults
+        results.AnalysisSummary.AddAnalysisSummaryRow(Date.Today, New Date(2025, 10, 1), New Date(2026, 9, 30), "2031", "N")
+        Dim criterion = New VendorServicesAgent().GetHighRiskCriterias().Cast(Of HighRiskCriteria)().First()
+        Dim detail = results.HighRiskAnalysisResultsDetails.NewHighRiskAnalysisResultsDetailsRow()
+        detail.VendorID = "101" : detail.HighRiskCriteriaID = criterion.HighRiskCriteriaID : detail.Value = 7 : detail.RiskScore = 1
+        results.HighRiskAnalysisResultsDetails.Rows.Add(detail)
+        Dim xml As New IO.StringWriter()
+        results.WriteXml(xml, XmlWriteMode.DiffGram)
+
+        ServiceInstance.VendorServices().SaveHighRiskAnalysisResults(xml.ToString())
+
+        Assert.Equal(7D, CDec(central.ExecuteScalar("SELECT d.Value FROM HighRiskAnalysisResultsDetails d JOIN HighRiskAnalysisResults r ON r.HighRiskAnalysisResultsID = d.HighRiskAnalysisResultsID WHERE r.FiscalYear = '2031' AND r.VendorID = '101'")))
+        Assert.Contains("2031", ServiceInstance.VendorServices().GetHighRiskFiscalYears())
+    End Sub
+
 End Class
