@@ -8470,9 +8470,11 @@ CREATE TABLE HEARING (
 
 -- HighRiskAnalysisResults: Mapping/HighRiskAnalysisResultsMapping.vb
 CREATE TABLE HighRiskAnalysisResults (
-    HighRiskAnalysisResultsID int NOT NULL,
+    HighRiskAnalysisResultsID int IDENTITY(1,1) NOT NULL,
     VendorID varchar(6) NULL,
     AnalysisDate datetime NULL,
+    StartDate datetime NULL,
+    EndDate datetime NULL,
     HighRiskScore varchar(1) NULL,
     TipAnalysis varchar(1) NULL,
     FiscalYear varchar(4) NULL,
@@ -8485,14 +8487,19 @@ CREATE TABLE HighRiskAnalysisResults (
 
 -- HighRiskAnalysisResultsDetails: Mapping/HighRiskAnalysisResultsDetailsMapping.vb
 CREATE TABLE HighRiskAnalysisResultsDetails (
-    HighRiskAnalysisResultsDetailsID int NOT NULL,
+    HighRiskAnalysisResultsDetailsID int IDENTITY(1,1) NOT NULL,
     HighRiskAnalysisResultsID int NULL,
+    HighRiskCriteriaID int NULL,
     AutoAssign varchar(1) NULL,
     Operator varchar(10) NULL,
     Value decimal(18,2) NULL,
     Factor decimal(18,2) NULL,
     Include varchar(1) NULL,
     RiskScore decimal(18,2) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
     PRIMARY KEY (HighRiskAnalysisResultsDetailsID)
 );
 
@@ -8512,6 +8519,26 @@ CREATE TABLE HighRiskCriteria (
     ValueFormat varchar(20) NULL,
     DefaultValue decimal(18,2) NULL,
     PRIMARY KEY (HighRiskCriteriaID)
+);
+
+-- HighRiskFiscalYearCriteria: the high-risk criteria a fiscal year's analysis was saved with (uspPreserveHighRiskFiscalYearCriteria,
+-- read back by uspGetHighRiskFiscalYearCriteria).
+CREATE TABLE HighRiskFiscalYearCriteria (
+    FiscalYear varchar(4) NOT NULL,
+    HighRiskCriteriaID int NOT NULL,
+    Name varchar(100) NULL,
+    AutoAssign varchar(1) NULL,
+    Operator varchar(10) NULL,
+    Value decimal(18,2) NULL,
+    Tip varchar(4) NULL,
+    Factor decimal(18,2) NULL,
+    Include varchar(1) NULL,
+    SortOrder int NULL,
+    Description varchar(1000) NULL,
+    Description2 varchar(200) NULL,
+    ValueFormat varchar(20) NULL,
+    DefaultValue decimal(18,2) NULL,
+    PRIMARY KEY (FiscalYear, HighRiskCriteriaID)
 );
 
 -- HighRiskCriteriaVendorManualSet: Mapping/HighRiskCriteriaVendorManualSetMapping.vb
@@ -9782,39 +9809,23 @@ CREATE TABLE V_AVGMAXPRICE (
     PRIMARY KEY (PEERGROUP)
 );
 
--- V_CORPORATEPARENT (a view in the product; a table here): Mapping/V_CorporateParentMapping.vb
-CREATE TABLE V_CORPORATEPARENT (
-    CORPORATEPARENTID int NULL,
-    NAME varchar(255) NULL,
-    MAILINGADDRESS1 varchar(255) NULL,
-    MAILINGADDRESS2 varchar(255) NULL,
-    MAILINGCITY varchar(255) NULL,
-    MAILINGSTATECD varchar(255) NULL,
-    MAILINGZIPCODE varchar(255) NULL,
-    TELEPHONE varchar(255) NULL,
-    FEDERALTAXNUMBER varchar(255) NULL,
-    AUTHORIZEDAGENTTITLE varchar(255) NULL,
-    AUTHORIZEDAGENTSALUTATION varchar(255) NULL,
-    AUTHORIZEDAGENTLASTNAME varchar(255) NULL,
-    AUTHORIZEDAGENTFIRSTNAME varchar(255) NULL,
-    USECORPPARENTBANKACCOUNT varchar(255) NULL,
-    BANKNAME varchar(255) NULL,
-    BANKTRANSITNUMBER varchar(255) NULL,
-    BANKACCOUNTNUMBER varchar(255) NULL,
-    BANKSTMTMAILINGADDRESS1 varchar(255) NULL,
-    BANKSTMTMAILINGADDRESS2 varchar(255) NULL,
-    BANKSTMTMAILINGCITY varchar(255) NULL,
-    BANKSTMTMAILINGSTATECD varchar(255) NULL,
-    BANKSTMTMAILINGZIPCODE varchar(255) NULL,
-    UPDATERECORD varchar(255) NULL,
-    CREATEUSERID varchar(255) NULL,
-    CREATEDTTM datetime NULL,
-    MODIFYUSERID varchar(255) NULL,
-    MODIFYDTTM datetime NULL,
-    EMAILADDRESS varchar(255) NULL,
-    FAXNBR varchar(255) NULL,
-    HEADQUARTERID varchar(255) NULL
-);
+-- V_CORPORATEPARENT (059 Mapping/V_CorporateParentMapping.vb, dsCorporateParentAC; the corporate parents' list of the
+-- web services): each corporate parent with its mailing (Mail) and bank statement (Bank) address (AddressCrossRef of
+-- table CorpPrnt).
+CREATE VIEW V_CORPORATEPARENT AS
+SELECT cp.CORPORATEPARENTID, cp.NAME, ma.Address1 AS MAILINGADDRESS1, ma.Address2 AS MAILINGADDRESS2, ma.City AS MAILINGCITY,
+       ma.StateCd AS MAILINGSTATECD, ma.ZIPCode AS MAILINGZIPCODE, cp.TELEPHONE, cp.FEDERALTAXNUMBER,
+       NULL AS AUTHORIZEDAGENTTITLE, NULL AS AUTHORIZEDAGENTSALUTATION, NULL AS AUTHORIZEDAGENTLASTNAME,
+       NULL AS AUTHORIZEDAGENTFIRSTNAME, cp.USECORPPARENTBANKACCOUNT, cp.BANKNAME, cp.BANKTRANSITNUMBER,
+       cp.BANKACCOUNTNUMBER, ba.Address1 AS BANKSTMTMAILINGADDRESS1, ba.Address2 AS BANKSTMTMAILINGADDRESS2,
+       ba.City AS BANKSTMTMAILINGCITY, ba.StateCd AS BANKSTMTMAILINGSTATECD, ba.ZIPCode AS BANKSTMTMAILINGZIPCODE,
+       cp.UPDATERECORD, cp.CREATEUSERID, cp.CREATEDTTM, cp.MODIFYUSERID, cp.MODIFYDTTM, cp.EMAILADDRESS, cp.FAXNBR,
+       cp.HEADQUARTERID
+FROM CORPORATEPARENT cp
+LEFT JOIN AddressCrossRef mx ON mx.TableName = 'CorpPrnt' AND mx.TableKey = cp.CORPORATEPARENTID AND mx.AddressType = 'Mail'
+LEFT JOIN Address ma ON ma.AddressID = mx.AddressID
+LEFT JOIN AddressCrossRef bx ON bx.TableName = 'CorpPrnt' AND bx.TableKey = cp.CORPORATEPARENTID AND bx.AddressType = 'Bank'
+LEFT JOIN Address ba ON ba.AddressID = bx.AddressID;
 
 -- V_CORPORATE_STORES (a view in the product; a table here): Mapping/CorporateStoreMapping.vb
 CREATE TABLE V_CORPORATE_STORES (
