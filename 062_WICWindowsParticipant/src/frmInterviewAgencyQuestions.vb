@@ -343,10 +343,15 @@ Public Class frmInterviewAgencyQuestions
 #Region " Methods - Private Methods  "
 
     ''' <summary>
-    ''' Fills the grid when the form opens: every question of the package, with no search filters
-    ''' and no no-results message.
+    ''' Reads the package of the agency's interviews of this type and fills the grid when the form
+    ''' opens: every question of the package, with no search filters and no no-results message.
     ''' </summary>
     Private Sub LoadData()
+        Dim lAgencyID As String = AgencyID
+        Package = ServiceAgents.Instance.ParticipantServicesAgent.GetInterviewAgencyPackageData(pAgencyIDs:=lAgencyID, pInterviewTypes:=InterviewType)
+        Package.AgencyID = lAgencyID
+        Package.InterviewType = InterviewType
+        Package.GetNextDataBaseValue = AddressOf ServiceAgents.Instance.ParticipantServicesAgent.GetNextInterviewAgencyValue
         AddColumns()
         Search(False, 0, False)
     End Sub

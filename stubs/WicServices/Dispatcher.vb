@@ -32,7 +32,7 @@ Namespace Global.WicServicesStandIn
             {"FoodInstrumentService", {GetType(WIC.FoodInstruments.FoodInstrumentsManager)}},
             {"InventoryServices", {GetType(WIC.Inventory.InventoryManager)}},
             {"NonWicAppServices", {GetType(WIC.NonWicApp.NonWicMananger)}},
-            {"ParticipantServices", {GetType(WIC.Participant.ParticipantManager), GetType(WIC.Participant.ParticipantSearch)}},
+            {"ParticipantServices", {GetType(WIC.Participant.ParticipantManager), GetType(WIC.Participant.ParticipantSearch), GetType(WIC.Participant.InterviewAgencyManager)}},
             {"SecurityServices", {GetType(WIC.Security.SecurityManager)}},
             {"SystemService", {GetType(WIC.Utilities.SystemManager)}},
             {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager)}},
@@ -48,6 +48,8 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices.GetHighRiskPartcipantsSummary", "GetHighRiskParticipantsSummary"},
             {"ParticipantServices.CreatePseudoCertification", "CreatePsuedoCertification"},
             {"ParticipantServices.GetPregnancyByStatewicid", "GetPostpartumByStatewicid"},
+            {"ParticipantServices.GetNextInterviewAgencyValue", "GetNextValue"},
+            {"ParticipantServices.CheckInterviewAgencyRecordInUse", "RecordInUse"},
             {"SystemService.IsClinicsUsedByAnotherUser", "IsClinicUsedByAnotherUser"},
             {"CalendarServices.IsApptScheduledForDuration", "AppointmentsScheduledForResourceDateTimeDuration"},
             {"DirectDistributionServices.SaveGroceryListTrans", "SaveDirectDistTrans"},
@@ -106,6 +108,10 @@ Namespace Global.WicServicesStandIn
                 If element IsNot Nothing Then
                     used.Add(element)
                     values(i) = FromWire(element, type)
+                ElseIf type Is GetType(DRALENIA.BPDS.DataAccess.DBHelper) Then
+                    ' A manager's shared method (055 InterviewAgencyManager) works on the database helper of a manager,
+                    ' which the agent's offline branch hands on.
+                    values(i) = New Operations.ParticipantServices().DBHelper
                 ElseIf p.IsOptional AndAlso Not (TypeOf p.DefaultValue Is DBNull) Then
                     values(i) = p.DefaultValue
                 ElseIf type.IsValueType Then
