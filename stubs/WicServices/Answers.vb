@@ -34,15 +34,16 @@ Namespace Global.WicServicesStandIn
         }
 
         ''' <summary>The operations whose callers use the text as it is (the URL of an online page the vendor windows open, the
-        ''' next number of an EBT batch file that the EBT management window shows).</summary>
-        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum"}
+        ''' next number of an EBT batch file that the EBT management window shows, the next id of a nutrition-assessment
+        ''' question, answer, name or text that the interview package reads as a number).</summary>
+        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue"}
 
         ''' <summary>The operation the calling thread answers ("Service.Operation").</summary>
         <ThreadStatic> Public Current As String
 
         ''' <summary>A value as the text the callers of the current operation read.</summary>
         Public Function ToText(ByVal value As Object) As String
-            If value Is Nothing OrElse TypeOf value Is String Then Return CStr(value)
+            If value Is Nothing OrElse TypeOf value Is String OrElse PlainText.Contains(If(Current, "")) Then Return CStr(value)
             If XmlSerialized.Contains(If(Current, "")) Then Return WIC.Common.Utilities.FromObjectToXML(value)
             Dim xml As String = Nothing
             ' A list of texts goes as the GenericListOfString the agents read it into.

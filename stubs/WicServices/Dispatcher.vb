@@ -50,6 +50,7 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices.GetPregnancyByStatewicid", "GetPostpartumByStatewicid"},
             {"ParticipantServices.GetNextInterviewAgencyValue", "GetNextValue"},
             {"ParticipantServices.CheckInterviewAgencyRecordInUse", "RecordInUse"},
+            {"ParticipantServices.SaveInterviewAgencyPackageData", "SaveInterviewAgencyPackage"},
             {"SystemService.IsClinicsUsedByAnotherUser", "IsClinicUsedByAnotherUser"},
             {"CalendarServices.IsApptScheduledForDuration", "AppointmentsScheduledForResourceDateTimeDuration"},
             {"DirectDistributionServices.SaveGroceryListTrans", "SaveDirectDistTrans"},
@@ -260,6 +261,8 @@ Namespace Global.WicServicesStandIn
                     type Is GetType(DataTable)) Then
                 Return Answers.FromText(element.InnerText, type)
             End If
+            ' An object the agent sends compressed (ObjectTranslator.toXML(o, True): the interview package) is read back so.
+            If isText AndAlso element.InnerText.StartsWith("<BINARYDATA ") Then Return Global.WIC.Common.ObjectTranslator.fromXML(element.InnerText, type)
             ' Any other object the agent writes with Translator.toXML (NonWicWomanInfantInfo) is read with its fromXML.
             If isText AndAlso type.IsClass AndAlso element.InnerText.StartsWith("<") Then
                 Dim value As Object = Activator.CreateInstance(type)

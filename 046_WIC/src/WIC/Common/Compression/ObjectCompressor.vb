@@ -5,6 +5,31 @@ Namespace WIC.Common.Compression
 
     Public Class ObjectCompressor
 
+        ''' <summary>
+        ''' The flag of a Static local of an instance method is a field of the object (StaticLocalInitFlag), which the
+        ''' .NET Framework's Microsoft.VisualBasic marks serializable and Mono's does not: it is written by its State.
+        ''' </summary>
+        Private Shared ReadOnly Surrogates As Runtime.Serialization.SurrogateSelector = NewSurrogates()
+
+        Private Shared Function NewSurrogates() As Runtime.Serialization.SurrogateSelector
+            Dim selector As New Runtime.Serialization.SurrogateSelector()
+            selector.AddSurrogate(GetType(Microsoft.VisualBasic.CompilerServices.StaticLocalInitFlag), New Runtime.Serialization.StreamingContext(Runtime.Serialization.StreamingContextStates.All), New StaticLocalInitFlagSurrogate())
+            Return selector
+        End Function
+
+        Private Class StaticLocalInitFlagSurrogate
+            Implements Runtime.Serialization.ISerializationSurrogate
+
+            Public Sub GetObjectData(obj As Object, info As Runtime.Serialization.SerializationInfo, context As Runtime.Serialization.StreamingContext) Implements Runtime.Serialization.ISerializationSurrogate.GetObjectData
+                info.AddValue("State", CType(obj, Microsoft.VisualBasic.CompilerServices.StaticLocalInitFlag).State)
+            End Sub
+
+            Public Function SetObjectData(obj As Object, info As Runtime.Serialization.SerializationInfo, context As Runtime.Serialization.StreamingContext, selector As Runtime.Serialization.ISurrogateSelector) As Object Implements Runtime.Serialization.ISerializationSurrogate.SetObjectData
+                CType(obj, Microsoft.VisualBasic.CompilerServices.StaticLocalInitFlag).State = info.GetInt16("State")
+                Return obj
+            End Function
+        End Class
+
 
         Public Shared Function Decompress(inStream As Stream, _
                                           Optional ByRef ZipCompressor As ZipCompressor = Nothing _
@@ -21,7 +46,7 @@ Namespace WIC.Common.Compression
                     ZipCompressor = New ZipCompressor()
                 End If
 
-                bf = New BinaryFormatter()
+                bf = New BinaryFormatter() With {.SurrogateSelector = Surrogates}
 
                 Using ms As New MemoryStream()
 
@@ -65,7 +90,7 @@ Namespace WIC.Common.Compression
                     ZipCompressor = New ZipCompressor()
                 End If
 
-                bf = New BinaryFormatter()
+                bf = New BinaryFormatter() With {.SurrogateSelector = Surrogates}
 
                 Using ms As New MemoryStream()
 
