@@ -1,8 +1,9 @@
+Imports FinancialManagement
 Imports WIC.ServiceAgents
 
 ''' <summary>
 ''' Financial reports of FinancialManagement (038, Fm3, Fm4) that the state office builds online: through the report
-''' classes as the Reports window starts them, against the central web services stand-in and its database.
+''' and workbook classes as the Reports window starts them, against the central web services stand-in and its database.
 ''' </summary>
 Public Class FinancialReportJobTests
     Implements IClassFixture(Of WebServicesStandIn)
@@ -12,6 +13,36 @@ Public Class FinancialReportJobTests
     Public Sub New(services As WebServicesStandIn)
         mServices = services
         mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    ''' <summary>
+    ''' Fm4: the FNS-798 workbook (statement 11111's template) holds a month's direct-shipped outlays. The statement builds
+    ''' its template and output folders on the domain's base folder, which in the program ends with a separator; the test
+    ''' host's domain has none under Mono, so the test gives its domain the base folder the program has while it runs.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFns798WorkbookHoldsTheMonthsDirectShippedOutlays()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, ISSUEDDATE, PARTICIPATIONDATE) VALUES (9801, '11/02/2026', '202611')")
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, DELIVERYSYSTEMTYPE, PROGRAMCODE, PAIDAMT, PAIDDATE) VALUES (98001, 9801, '9800001', 'S', '0', 123.45, '11/20/2026')")
+        Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Output", "FinancialStatements")
+        Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), New String() {})
+        Dim setup As AppDomainSetup = If(Type.GetType("Mono.Runtime") Is Nothing, Nothing, CType(GetType(AppDomain).GetProperty("SetupInformationNoCopy", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(AppDomain.CurrentDomain), AppDomainSetup))
+        Dim hostBase As String = AppDomain.CurrentDomain.BaseDirectory
+
+        Try
+            If setup IsNot Nothing Then setup.ApplicationBase = hostBase.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
+            Dim statement As New FNS798Statement With {.FiscalYear = "2027", .AccountingPeriod = "202611", .CertifyingOfficer = "Pat Lee, Finance Director", .Telephone = "2175550100"}
+            statement.FinancialsWebServiceInstance = ServiceInstance.FinancialServices()
+            statement.SystemWebServiceInstance = ServiceInstance.SystemServices()
+            statement.CreateSpreadSheet()
+        Finally
+            If setup IsNot Nothing Then setup.ApplicationBase = hostBase
+        End Try
+
+        Dim workbook As String = IO.File.ReadAllText(IO.Directory.GetFiles(folder).Except(before).Single())
+        Dim directShipped As String = workbook.Substring(workbook.IndexOf("Direct Shipped Items Worksheet"))
+        Assert.Contains(">123.45<", directShipped)
     End Sub
 
     ''' <summary>Fm3, Fm4: a report's parameters (its heading) reach the window that prints it, with its rows.</summary>

@@ -46,6 +46,26 @@ Public Class SystemAdminJobTests
         Assert.Equal(7L, New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber().GetNextSequenceNumber("APL"))
     End Sub
 
+    ''' <summary>
+    ''' Y5: a local nutrition-assessment question added to the agency's package as the question wizard adds it is saved
+    ''' and read back with the package the questions window opens on.
+    ''' </summary>
+    <Fact>
+    Public Sub ALocalNutritionAssessmentQuestionSavedIsReadBackWithTheAgencysPackage()
+        Dim agent As WIC.ServiceAgents.ParticipantServicesAgent = WIC.ServiceAgents.Instance.ParticipantServicesAgent
+        Dim package As WIC.Participant.InterviewAgencyPackage = agent.GetInterviewAgencyPackageData(pAgencyIDs:="010", pInterviewTypes:="LNA")
+        package.AgencyID = "010"
+        package.InterviewType = "LNA"
+        package.GetNextDataBaseValue = AddressOf agent.GetNextInterviewAgencyValue
+        package.UpdateQuestion(0, 0, "T/F", "T/F", "P", "1", "4", package.AddQuestionName("Prenatal vitamins"), package.AddQuestionText("Iron & folic acid every day?"), False, Date.Today, Nothing)
+        agent.SaveInterviewAgencyPackage(package, "clinic1")
+
+        Dim saved As WIC.Participant.InterviewAgencyPackage = agent.GetInterviewAgencyPackageData(pAgencyIDs:="010", pInterviewTypes:="LNA")
+        Assert.Equal("LNA", Assert.Single(saved.Interviews).InterviewType)
+        Assert.Equal(Assert.Single(saved.Agencies).InterviewID, Assert.Single(saved.Questions).InterviewID)
+        Assert.Equal("Iron & folic acid every day?", Assert.Single(saved.QuestionTexts).Description)
+    End Sub
+
     ''' <summary>Y4: the EBT settings saved in the EBT management window are the ones it reads back.</summary>
     <Fact>
     Public Sub TheEBTSettingsSavedAreTheOnesReadBack()
