@@ -32,7 +32,7 @@ Namespace Global.WicServicesStandIn
             {"FoodInstrumentService", {GetType(WIC.FoodInstruments.FoodInstrumentsManager)}},
             {"InventoryServices", {GetType(WIC.Inventory.InventoryManager)}},
             {"NonWicAppServices", {GetType(WIC.NonWicApp.NonWicMananger)}},
-            {"ParticipantServices", {GetType(WIC.Participant.ParticipantManager), GetType(WIC.Participant.ParticipantSearch)}},
+            {"ParticipantServices", {GetType(WIC.Participant.ParticipantManager), GetType(WIC.Participant.ParticipantSearch), GetType(WIC.Participant.InterviewAgencyManager)}},
             {"SecurityServices", {GetType(WIC.Security.SecurityManager)}},
             {"SystemService", {GetType(WIC.Utilities.SystemManager)}},
             {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager)}},
@@ -48,6 +48,9 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices.GetHighRiskPartcipantsSummary", "GetHighRiskParticipantsSummary"},
             {"ParticipantServices.CreatePseudoCertification", "CreatePsuedoCertification"},
             {"ParticipantServices.GetPregnancyByStatewicid", "GetPostpartumByStatewicid"},
+            {"ParticipantServices.GetNextInterviewAgencyValue", "GetNextValue"},
+            {"ParticipantServices.CheckInterviewAgencyRecordInUse", "RecordInUse"},
+            {"ParticipantServices.SaveInterviewAgencyPackageData", "SaveInterviewAgencyPackage"},
             {"SystemService.IsClinicsUsedByAnotherUser", "IsClinicUsedByAnotherUser"},
             {"SystemService.RecordStaffActivity", "RecordStaffTask"},
             {"CalendarServices.IsApptScheduledForDuration", "AppointmentsScheduledForResourceDateTimeDuration"},
@@ -107,6 +110,10 @@ Namespace Global.WicServicesStandIn
                 If element IsNot Nothing Then
                     used.Add(element)
                     values(i) = FromWire(element, type)
+                ElseIf type Is GetType(DRALENIA.BPDS.DataAccess.DBHelper) Then
+                    ' A manager's shared method (055 InterviewAgencyManager) works on the database helper of a manager,
+                    ' which the agent's offline branch hands on.
+                    values(i) = New Operations.ParticipantServices().DBHelper
                 ElseIf p.IsOptional AndAlso Not (TypeOf p.DefaultValue Is DBNull) Then
                     values(i) = p.DefaultValue
                 ElseIf type.IsValueType Then
@@ -255,6 +262,8 @@ Namespace Global.WicServicesStandIn
                     type Is GetType(DataTable)) Then
                 Return Answers.FromText(element.InnerText, type)
             End If
+            ' An object the agent sends compressed (ObjectTranslator.toXML(o, True): the interview package) is read back so.
+            If isText AndAlso element.InnerText.StartsWith("<BINARYDATA ") Then Return Global.WIC.Common.ObjectTranslator.fromXML(element.InnerText, type)
             ' Any other object the agent writes with Translator.toXML (NonWicWomanInfantInfo) is read with its fromXML.
             If isText AndAlso type.IsClass AndAlso element.InnerText.StartsWith("<") Then
                 Dim value As Object = Activator.CreateInstance(type)
