@@ -322,7 +322,8 @@ Public Class frmViolationTypes
         checkboxflag.Name = "Flag"
         checkboxflag.TrueValue = True
         checkboxflag.FalseValue = False
-        checkboxflag.Width = 0
+        ' A hidden column takes its minimum width, as Windows Forms gives a width below it (Mono refuses one).
+        checkboxflag.Width = checkboxflag.MinimumWidth
         checkboxflag.Visible = False
         Me.dgvViolationTypes.Columns.Add(checkboxflag)
 
@@ -331,7 +332,7 @@ Public Class frmViolationTypes
         violationTypeSystemDefinedColumn.HeaderText = ""
         violationTypeSystemDefinedColumn.DataPropertyName = COL_SYSTEM_DEFINED
         violationTypeSystemDefinedColumn.Name = COL_SYSTEM_DEFINED
-        violationTypeSystemDefinedColumn.Width = 0
+        violationTypeSystemDefinedColumn.Width = violationTypeSystemDefinedColumn.MinimumWidth
         violationTypeSystemDefinedColumn.Visible = False
         Me.dgvViolationTypes.Columns.Add(violationTypeSystemDefinedColumn)
 
@@ -340,7 +341,7 @@ Public Class frmViolationTypes
         violationTypeIdColumn.HeaderText = "ViolationTypeId"
 
         violationTypeIdColumn.DataPropertyName = "violationtypeid"
-        violationTypeIdColumn.Width = 0
+        violationTypeIdColumn.Width = violationTypeIdColumn.MinimumWidth
         violationTypeIdColumn.Visible = False
         violationTypeIdColumn.Name = "violationtypeid"
         Me.dgvViolationTypes.Columns.Add(violationTypeIdColumn)
@@ -349,7 +350,7 @@ Public Class frmViolationTypes
         originalCategoryColumn.DataPropertyName = ColNames.OriginalCategoryDataProperty
         originalCategoryColumn.HeaderText = "Original Category"
         originalCategoryColumn.Name = ColNames.OriginalCategoryDataProperty
-        originalCategoryColumn.Width = 0
+        originalCategoryColumn.Width = originalCategoryColumn.MinimumWidth
         originalCategoryColumn.Visible = False
         ' Gets the same item list as Category, so any stored category value can be shown.
         Me.LoadViolationCategories(originalCategoryColumn)
@@ -360,7 +361,7 @@ Public Class frmViolationTypes
         cellStatusColumn.DataPropertyName = String.Empty
         cellStatusColumn.HeaderText = String.Empty
         cellStatusColumn.Name = "CellStatus"
-        cellStatusColumn.Width = 0
+        cellStatusColumn.Width = cellStatusColumn.MinimumWidth
         cellStatusColumn.Visible = False
         Me.dgvViolationTypes.Columns.Add(cellStatusColumn)
 
@@ -368,7 +369,7 @@ Public Class frmViolationTypes
         Dim violationTypeInUseColumn As New DataGridViewTextBoxColumn
         violationTypeInUseColumn.HeaderText = "ViolationType In Use"
         violationTypeInUseColumn.DataPropertyName = "ViolationTypeInUse"
-        violationTypeInUseColumn.Width = 0
+        violationTypeInUseColumn.Width = violationTypeInUseColumn.MinimumWidth
         violationTypeInUseColumn.Visible = False
         violationTypeInUseColumn.Name = "ViolationTypeInUse"
         Me.dgvViolationTypes.Columns.Add(violationTypeInUseColumn)
@@ -377,7 +378,7 @@ Public Class frmViolationTypes
         Dim ViolationTypeIDExistsWithOtherCategoryColumn As New DataGridViewTextBoxColumn
         ViolationTypeIDExistsWithOtherCategoryColumn.HeaderText = "Type ID Exists With Other Category"
         ViolationTypeIDExistsWithOtherCategoryColumn.DataPropertyName = "TypeIDExistsWithOtherCategory"
-        ViolationTypeIDExistsWithOtherCategoryColumn.Width = 0
+        ViolationTypeIDExistsWithOtherCategoryColumn.Width = ViolationTypeIDExistsWithOtherCategoryColumn.MinimumWidth
         ViolationTypeIDExistsWithOtherCategoryColumn.Visible = False
         ViolationTypeIDExistsWithOtherCategoryColumn.Name = "TypeIDExistsWithOtherCategory"
         Me.dgvViolationTypes.Columns.Add(ViolationTypeIDExistsWithOtherCategoryColumn)
@@ -386,7 +387,7 @@ Public Class frmViolationTypes
         Dim OriginalViolationtypeIDCol As New DataGridViewTextBoxColumn
         OriginalViolationtypeIDCol.HeaderText = "OriginalViolationTypeId"
         OriginalViolationtypeIDCol.DataPropertyName = "OriginalViolationTypeId"
-        OriginalViolationtypeIDCol.Width = 0
+        OriginalViolationtypeIDCol.Width = OriginalViolationtypeIDCol.MinimumWidth
         OriginalViolationtypeIDCol.Visible = False
         OriginalViolationtypeIDCol.Name = "OriginalViolationTypeId"
         Me.dgvViolationTypes.Columns.Add(OriginalViolationtypeIDCol)

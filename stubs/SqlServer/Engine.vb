@@ -38,6 +38,11 @@ Friend Class Engine
     ''' <summary>Where the answer's tokens go; Nothing while a database is made from schema.sql.</summary>
     Public Out As TdsWriter
     Private mTranCount As Integer
+    ''' <summary>
+    ''' A transaction begun whose SQLite transaction waits for its first statement: as on SQL Server, BEGIN TRAN alone
+    ''' locks nothing (059's VendorManager begins one and saves the violation classification on another connection).
+    ''' </summary>
+    Private mTranPending As Boolean
     Private tranId As Long
     Private textColumns As HashSet(Of String)
     Private dateColumns As HashSet(Of String)
@@ -325,6 +330,7 @@ Friend Class Engine
 
     Private Function MakeCommand(ByVal sql As String, ByVal toks As List(Of Tok), ByVal sc As Scope) As SqliteCommand
         If Program.Trace Then Program.Log("   sqlite: " & sql.Trim())
+        StartPendingTran()
         Dim cmd As New SqliteCommand(sql, Conn)
         cmd.CommandTimeout = 10
         For Each name In toks.Where(Function(t) t.Kind = TK.Var AndAlso Not IsTableVar(t.Text)).Select(Function(t) t.Text.ToLowerInvariant()).Distinct()
@@ -602,7 +608,7 @@ Friend Class Engine
 
     Public Sub BeginTran()
         If mTranCount = 0 Then
-            RunSql("BEGIN IMMEDIATE")
+            mTranPending = True
             tranId += 1
             Out?.EnvChangeBytes(8, BitConverter.GetBytes(tranId), {})
         End If
@@ -613,7 +619,8 @@ Friend Class Engine
         If mTranCount = 0 Then Throw New SqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.")
         mTranCount -= 1
         If mTranCount = 0 Then
-            RunSql("COMMIT")
+            If Not mTranPending Then RunSql("COMMIT")
+            mTranPending = False
             Out?.EnvChangeBytes(9, {}, BitConverter.GetBytes(tranId))
         End If
     End Sub
@@ -627,8 +634,15 @@ Friend Class Engine
         End If
         mTranCount = 0
         savepoints.Clear()
-        RunSql("ROLLBACK")
+        If Not mTranPending Then RunSql("ROLLBACK")
+        mTranPending = False
         Out?.EnvChangeBytes(10, {}, BitConverter.GetBytes(tranId))
+    End Sub
+
+    Private Sub StartPendingTran()
+        If Not mTranPending Then Return
+        mTranPending = False
+        RunSql("BEGIN IMMEDIATE")
     End Sub
 
     Private Sub RunSql(ByVal sql As String)
@@ -642,6 +656,7 @@ Friend Class Engine
 
     Public Sub Savepoint(ByVal name As String)
         If mTranCount = 0 OrElse String.IsNullOrEmpty(name) Then Return
+        StartPendingTran()
         RunSql("SAVEPOINT """ & name.Replace("""", """""") & """")
         savepoints.Add(name)
     End Sub
@@ -682,7 +697,7 @@ Friend Class Engine
 
     Public Sub Close()
         Try
-            If mTranCount > 0 Then RunSql("ROLLBACK")
+            If mTranCount > 0 AndAlso Not mTranPending Then RunSql("ROLLBACK")
         Catch
         End Try
         Conn.Dispose()

@@ -447,4 +447,14 @@ Friend Module SqlFunctions
         End Function
     End Class
 
+    ''' <summary>ISNUMERIC: 1 where the text reads as a number (059 ViolationTypeManagement's next violation type id), else 0.</summary>
+    <SqliteFunction(Name:="isnumeric", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Public Class FnIsNumeric
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            Dim d As Double
+            Return If(Not IsNull(args) AndAlso Double.TryParse(Str(args(0)), NumberStyles.Any, CultureInfo.InvariantCulture, d), 1L, 0L)
+        End Function
+    End Class
+
 End Module

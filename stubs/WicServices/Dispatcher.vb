@@ -35,7 +35,7 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices", {GetType(WIC.Participant.ParticipantManager), GetType(WIC.Participant.ParticipantSearch)}},
             {"SecurityServices", {GetType(WIC.Security.SecurityManager)}},
             {"SystemService", {GetType(WIC.Utilities.SystemManager)}},
-            {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager)}},
+            {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager), GetType(WIC.Vendor.ViolationTypeManagement), GetType(WIC.Vendor.ViolationClassification)}},
             {"VendorAlertService", {GetType(WIC.Vendor.VendorAlertDataManager)}}
         }
 

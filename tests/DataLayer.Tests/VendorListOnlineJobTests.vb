@@ -130,6 +130,20 @@ Public Class VendorListOnlineJobTests
     End Sub
 
     ''' <summary>V9: High Risk Criteria lists the shipped criteria, the total (TOT) that makes a vendor high risk among them.</summary>
+    ''' <summary>U5: a violation classification added in the reference utility (frmViolationClassification) is read back to edit.</summary>
+    <Fact>
+    Public Sub AViolationClassificationAddedIsReadBackToEdit()
+        Dim added As New WIC.Utilities.dsViolationClassification
+        added.dtViolationClassification.AdddtViolationClassificationRow("B", "Major", 500, 0, 12, 0, 30, 0, 90, "I")
+
+        ServiceInstance.VendorServices().SaveViolationClassification(added.GetXml())
+
+        Dim read As New WIC.Utilities.dsViolationClassification
+        read.ReadXml(New IO.StringReader(ServiceInstance.VendorServices().GetViolationClassification("B")))
+        Assert.Equal("Major", read.dtViolationClassification(0).Description)
+        Assert.Equal(30S, read.dtViolationClassification(0).SecondOccuranceDisqLength)
+    End Sub
+
     <Fact>
     Public Sub TheHighRiskCriteriaAreListed()
         Dim criteria = New VendorServicesAgent().GetHighRiskCriterias()

@@ -1,13 +1,14 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.VendorServices: operations of the vendor service that neither 057's VendorService nor 059's VendorManager
-' holds, written from their callers (the vendor windows of 040, 036 and 064), doing their work on the central
-' database through the vendor manager.
+' holds, written from their callers (the vendor windows of 040, 036 and 064, the reference utility's 066), doing their
+' work on the central database through the vendor manager and 059's violation type and monitor area classes.
 
 Imports DRALENIA.BPDS.DataAccess
 
 Namespace Global.WicServicesStandIn.Operations
 
     Public Class VendorServices
+        Inherits WIC.Common.BusinessManagerBase
 
         ''' <summary>
         ''' The vendors a group training is scheduled for (040 frmScheduleGroupTraining), by vendor id, store types,
@@ -30,6 +31,67 @@ Namespace Global.WicServicesStandIn.Operations
             Dim xml As String = Nothing
             Call New Translator().WriteXMLResponse(New WIC.Vendor.VendorManager().GetPreviousVendorPrice(vendorId, pricelistdate), xml)
             Return xml
+        End Function
+
+        ''' <summary>
+        ''' The violation classifications (066 frmViolationClassificationItems, frmViolationTypes), read into
+        ''' dsViolationClassification under its column names.
+        ''' </summary>
+        Public Function GetViolationClassificationItems() As DataSet
+            Dim data As New WIC.Utilities.dsViolationClassification()
+            Try
+                DBHelper.FillTable("SELECT ViolationClassification, Description, FirstOccurrenceFineAmount AS FirstOccuranceFineAmount," &
+                    " FirstOccurrenceDisqLength AS FirstOccuranceDisqLength, SubsequentPeriod, SecondOccurrenceFineAmount AS SecondOccuranceFineAmount," &
+                    " SecondOccurrenceDisqLength AS SecondOccuranceDisqLength, ThirdOccurrenceFineAmount AS ThirdOccuranceFineAmount," &
+                    " ThirdOccurrenceDisqLength AS ThirdOccuranceDisqLength FROM ViolationClassification ORDER BY ViolationClassification",
+                    data.Tables(0))
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return data
+        End Function
+
+        ''' <summary>One violation classification (066 frmViolationClassification, to edit or view it).</summary>
+        Public Function GetViolationClassification(ByVal vViolationClassificationId As String) As DataSet
+            Dim data As DataSet = GetViolationClassificationItems()
+            For Each row As DataRow In data.Tables(0).Select()
+                If CStr(row("ViolationClassification")) <> vViolationClassificationId Then row.Delete()
+            Next
+            data.AcceptChanges()
+            Return data
+        End Function
+
+        ''' <summary>
+        ''' The violation types (066 frmViolationTypes, frmViolationClassificationItems, frmMonitoringAreas), read into
+        ''' dsViolationTypes: each type's keys as loaded, whether a violation uses it and whether its id stands in another category.
+        ''' </summary>
+        Public Function GetViolationTypes() As DataSet
+            Dim data As New WIC.Vendor.dsViolationTypes()
+            Try
+                DBHelper.FillTable("SELECT t.Description, t.Category, ISNULL(t.Classification, '') AS Classification, t.SystemDefined, t.ViolationTypeID, t.Category AS OriginalCategory, t.Active," &
+                    " CASE WHEN EXISTS (SELECT 1 FROM Violation v WHERE v.Category = t.Category AND v.ViolationTypeID = t.ViolationTypeID) THEN 'Y' ELSE 'N' END AS ViolationTypeInUse," &
+                    " CASE WHEN EXISTS (SELECT 1 FROM ViolationType o WHERE o.ViolationTypeID = t.ViolationTypeID AND o.Category <> t.Category) THEN 'Y' ELSE 'N' END AS TypeIDExistsWithOtherCategory," &
+                    " t.ViolationTypeID AS OriginalViolationTypeID, t.SortValue, t.SanctionPoints, t.DaysToApply FROM ViolationType t ORDER BY t.SortValue",
+                    data.Tables(0))
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return data
+        End Function
+
+        ''' <summary>The violation types added, changed and deleted (066 frmViolationTypes), by 059's ViolationTypeManagement.</summary>
+        Public Function SaveViolationTypes(ByVal ds As DataSet) As String
+            Dim data As New WIC.Vendor.dsViolationTypes()
+            data.Merge(ds)
+            Call New WIC.Vendor.ViolationTypeManagement(data).SaveViolationTypes()
+            Return ""
+        End Function
+
+        ''' <summary>The monitoring areas (066 frmMonitoringAreas, through the agent), by 059's MonitorAreaWrapper.</summary>
+        Public Function GetMonitorAreaData() As DataSet
+            Dim data As New WIC.Vendor.dsMonitorArea()
+            Call New WIC.Vendor.MonitorAreaWrapper(data).GetMonitorAreaData()
+            Return data
         End Function
 
         Private Shared Function List(ByVal values() As Integer) As String
