@@ -49,6 +49,12 @@ Public Class DataGridViewDecimalCell
 
         MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, _
                  dataGridViewCellStyle)
+        ' Mono's text box cell puts its own text box in as the grid's editor (Windows Forms keeps the one EditType
+        ' names, already joined to its grid): the editor of EditType goes back in its place.
+        If Not TypeOf MyBase.DataGridView.EditingControl Is DataGridViewDecimalControl Then
+            Dim editor As New DataGridViewDecimalControl With {.EditingControlDataGridView = MyBase.DataGridView}
+            GetType(DataGridView).GetProperty("EditingControlInternal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(MyBase.DataGridView, editor)
+        End If
 
         ' The cast holds because EditType names DataGridViewDecimalControl as the editor the grid
         ' creates.

@@ -134,11 +134,12 @@ Partial Public Class frmFoodItemBaseCatLimits
             Next
 
             AddAllToCBOs()
-            SetupComboboxes()
 
             ' Commits the <ALL> rows just inserted into the lookup tables so the dataset starts
-            ' with no pending changes.
+            ' with no pending changes (before the combo boxes select their first item, which Mono
+            ' would drop on the tables' change).
             mDS.AcceptChanges()
+            SetupComboboxes()
 
             'setup grid so that cbos are correct and ready to go
             'work laterally, i.e. first do all cbos and then work
