@@ -1218,6 +1218,9 @@ Public Class frmAdjunctiveEligibility
             .ShowCellToolTips = True
             .ReadOnly = False
         End With
+        ' The columns are added while the grid has no new row: Mono gives the new row no cell of a column added after
+        ' it, and then sizes the check box columns (AllCells) over it.
+        DGView.AllowUserToAddRows = False
         With mAdjunctiveEligibility.DataSet.ADJUNCTIVEINCOMEELIGIBILITY
             ' The order of these Add calls fixes the column indexes that are used by number
             ' throughout the form: 0 ADJUNCTIVEID, 1 ADJUNCTIVETYPE, 2 NAME, 3 INDIVIDUALONLY, 4
@@ -1235,6 +1238,7 @@ Public Class frmAdjunctiveEligibility
             DGView.Columns.Add(SetDGViewTextColumn(.MODIFYDTTMColumn.ColumnName, 5, False))
             DGView.Columns.Add(SetDGViewButtonColumn("Delete", 10, True))
         End With
+        DGView.AllowUserToAddRows = True
         DGView.Columns(3).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         DGView.Columns(3).HeaderCell.Style.WrapMode = DataGridViewTriState.False
     End Sub

@@ -21,6 +21,18 @@ Public Class ReferenceUtilityJobTests
     End Sub
 
     <Fact>
+    Public Sub AnAdjunctiveOptionMadeForIndividualsOnlyIsSavedSo()
+        ' As the adjunctive eligibility window's OK saves a standard option changed (U4): its update command's procedure.
+        Dim manager As New WIC.Participant.ParticipantManager()
+        Dim options As WIC.Participant.dsAdjunctiveEligibility = manager.GetAdjunctiveEligibility()
+        options.ADJUNCTIVEINCOMEELIGIBILITY.Rows(1)("INDIVIDUALONLY") = "Y"
+
+        manager.SaveAdjunctiveEligibility(options)
+
+        Assert.Equal("Y", manager.GetAdjunctiveEligibility().ADJUNCTIVEINCOMEELIGIBILITY.Rows(1)("INDIVIDUALONLY"))
+    End Sub
+
+    <Fact>
     Public Sub AWholesalerAddedWithItsNameAndAddressIsSavedAsAGroceryWholesaler()
         ' As the wholesaler window's Add saves one (U5): the fields it leaves empty are blank, the grocery kind is stored.
         Dim wholesaler As New WIC.Vendor.Wholesaler()
