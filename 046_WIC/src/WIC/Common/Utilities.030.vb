@@ -19,9 +19,7 @@ Namespace WIC.Common
         ''' <summary>
         ''' The running instances of the program named processName (no ".exe"), as
         ''' Process.GetProcessesByName gives them on Windows. Under Mono every program runs in a
-        ''' process of the runtime, so there the program is the first ".exe" of its command line; the
-        ''' programs of this machine are those on this session's display (another display's are
-        ''' another workstation's).
+        ''' process of the runtime, so there the program is the first ".exe" of its command line.
         ''' </summary>
         Public Shared Function GetProcessesByName(ByVal processName As String) As Process()
             If Type.GetType("Mono.Runtime") Is Nothing Then Return Process.GetProcessesByName(processName)
@@ -31,8 +29,7 @@ Namespace WIC.Common
                     Dim arguments() As String = IO.File.ReadAllText("/proc/" & candidate.Id & "/cmdline").Split(ChrW(0))
                     Dim program As String = Array.Find(arguments, Function(argument) argument.EndsWith(".exe", StringComparison.OrdinalIgnoreCase))
                     If IO.Path.GetFileName(arguments(0)).StartsWith("mono") AndAlso program IsNot Nothing AndAlso _
-                            String.Equals(IO.Path.GetFileNameWithoutExtension(program.Replace("\", "/")), processName, StringComparison.OrdinalIgnoreCase) AndAlso _
-                            Array.IndexOf(IO.File.ReadAllText("/proc/" & candidate.Id & "/environ").Split(ChrW(0)), "DISPLAY=" & Environment.GetEnvironmentVariable("DISPLAY")) >= 0 Then
+                            String.Equals(IO.Path.GetFileNameWithoutExtension(program.Replace("\", "/")), processName, StringComparison.OrdinalIgnoreCase) Then
                         instances.Add(candidate)
                     End If
                 Catch ex As IO.IOException
