@@ -6,7 +6,8 @@
 ' with return code DT75 (no account, as EBTHouseholdAccount.HasQUALATIAAccount reads it) for a household it does not
 ' hold; a set-up with the account as kept; a PIN reset or a bad PIN count reset of a card it does not hold with DT74;
 ' a card history (3100) with the cards given (created 0003, replacing an earlier 0503; the latest active, status 01,
-' the earlier 02). Other messages get a SOAP fault.
+' the earlier 02). For any other message (benefits, benefit and redemption histories, balances) it is not available:
+' HTTP 503 without an answer, which 052 QUALATIATransaction takes as no answer from the processor.
 
 
 Namespace Global.WicServicesStandIn

@@ -110,6 +110,11 @@ Namespace Global.WicServicesStandIn
                 Try
                     answer = EbtProcessor.Answer(reader.ReadToEnd())
                     response.StatusCode = 200
+                Catch ex As NotSupportedException
+                    ' A message the stand-in does not serve: the processor is not available for it (no answer).
+                    Program.Log("EBTProcessor: " & ex.Message)
+                    answer = ""
+                    response.StatusCode = 503
                 Catch ex As Exception
                     Program.Log("EBTProcessor: " & ex.Message)
                     answer = Fault(ex.Message)
