@@ -4,8 +4,8 @@
 ' database through 048's classes: the food distributed (DIRFoodDistributionManager, which fills a DataSet given to it),
 ' the counter's system configuration (the rows SystemConfiguration saves, and their saving), the redemption at the
 ' counter (frmRedemption: a household's food instruments, an instrument's items with what is redeemed of them, the active
-' UPCs; RedeemedFoodItems saves a checkout; frmViewHistory: a participant's distributions) and the CVB inventory of an inventory location (InventoryManager; Inventory
-' saves its receipts and adjustments).
+' UPCs; RedeemedFoodItems saves a checkout; a receipt held; frmViewHistory: a participant's distributions) and the CVB
+' inventory of an inventory location (InventoryManager; Inventory saves its receipts and adjustments).
 
 Imports WIC.DirectDistribution
 
@@ -94,6 +94,12 @@ Namespace Global.WicServicesStandIn.Operations
             items.SaveActiveUPCs()
             items.SaveRedeemedItems()
             Return items.DataSet
+        End Function
+
+        ''' <summary>001 frmRedemption Hold Receipt: the receipt held (RedeemGroceryListManager saves it); the empty answer the window reads as held, on which it closes.</summary>
+        Public Function SaveHeldReciepts(ByVal HeldRecieptXml As RedeemedHeldReciepts) As String
+            Call New RedeemGroceryListManager().SaveHeldReciepts(HeldRecieptXml)
+            Return ""
         End Function
 
         ''' <summary>001 InventoryManager: the location's open CVB batches (receipts and adjustments not emptied).</summary>
