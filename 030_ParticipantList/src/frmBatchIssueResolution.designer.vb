@@ -898,7 +898,7 @@ Partial Class frmBatchIssueResolution
         '
         'colHouseHoldId
         '
-        Me.colHouseHoldId.DataPropertyName = "HouseHoldId"
+        Me.colHouseHoldId.DataPropertyName = "HOUSEHOLDID"
         Me.colHouseHoldId.HeaderText = "Household ID"
         Me.colHouseHoldId.MinimumWidth = 70
         Me.colHouseHoldId.Name = "colHouseHoldId"
