@@ -8276,8 +8276,10 @@ CREATE TABLE COMPLIANCEBUYLISTCHECK (
 
 -- COMPLIANCEBUYPARTICIPANT: Mapping/ComplianceBuyParticipantMapping.vb
 CREATE TABLE COMPLIANCEBUYPARTICIPANT (
+    ComplianceBuyParticipantID int IDENTITY(1,1) NOT NULL,
     STATEWICID varchar(8) NOT NULL,
     FIRSTNAME varchar(20) NULL,
+    MiddleInitial varchar(1) NULL,
     LASTNAME varchar(25) NULL,
     DATEOFBIRTH datetime NULL,
     WICSTATUS varchar(1) NULL,
@@ -8286,7 +8288,21 @@ CREATE TABLE COMPLIANCEBUYPARTICIPANT (
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     HOUSEHOLDID varchar(8) NULL,
-    PRIMARY KEY (STATEWICID)
+    PRIMARY KEY (ComplianceBuyParticipantID)
+);
+
+-- ComplianceBuyInvestigator: the investigators who make compliance buys (059 VendorManager.GetComplianceBuyInvestigators
+-- and SaveComplianceBuyInvestigators: Manage Compliance Buys, Compliance Investigators; COMPLIANCEBUY names one by its id).
+CREATE TABLE ComplianceBuyInvestigator (
+    ComplianceBuyInvestigatorID int IDENTITY(1,1) NOT NULL,
+    FirstName varchar(20) NULL,
+    MiddleInitial varchar(1) NULL,
+    LastName varchar(25) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (ComplianceBuyInvestigatorID)
 );
 
 -- CORPORATEPARENT: Mapping/CorporateParentMapping.vb

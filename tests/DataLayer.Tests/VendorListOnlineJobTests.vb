@@ -178,4 +178,17 @@ Public Class VendorListOnlineJobTests
         Assert.Contains("2031", ServiceInstance.VendorServices().GetHighRiskFiscalYears())
     End Sub
 
+    ''' <summary>V9: a compliance buy participant added in Compliance Participants is saved with a WIC id of its own and listed.</summary>
+    <Fact>
+    Public Sub AComplianceBuyParticipantIsSavedAndListed()
+        Dim participants As DataTable = ServiceInstance.VendorServices().GetComplianceBuyParticipants()
+        participants.Rows.Add(DBNull.Value, "Jane", "Q", "Buyer")
+
+        ServiceInstance.VendorServices().SaveComplianceBuyParticipants(participants.GetChanges())
+
+        Dim saved = ServiceInstance.VendorServices().GetComplianceBuyParticipants().Select("LastName = 'Buyer'").Single()
+        Assert.Equal("Jane Buyer", saved("Name"))
+        Assert.NotEqual("", CStr(saved("StateWicId")))
+    End Sub
+
 End Class
