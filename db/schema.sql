@@ -8305,6 +8305,26 @@ CREATE TABLE ComplianceBuyInvestigator (
     PRIMARY KEY (ComplianceBuyInvestigatorID)
 );
 
+-- ComplianceBuyPackages and ComplianceBuyPackageDetails: the benefit packages of compliance buys, each a list of food
+-- distribution items with their quantity and benefit (059 VendorManager Get/Save/Update/DeleteComplianceBuyPackages).
+CREATE TABLE ComplianceBuyPackages (
+    PackageID int IDENTITY(1,1) NOT NULL,
+    Name varchar(50) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (PackageID)
+);
+CREATE TABLE ComplianceBuyPackageDetails (
+    PackageID int NOT NULL,
+    DistributionItemID int NOT NULL,
+    Quantity int NULL,
+    Instrument int NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL
+);
+
 -- CORPORATEPARENT: Mapping/CorporateParentMapping.vb
 CREATE TABLE CORPORATEPARENT (
     CORPORATEPARENTID int NOT NULL,

@@ -569,10 +569,15 @@ Namespace Infragistics.Win.UltraWinSchedule
             mIsNull = False
         End Sub
 
+        ''' <summary>True between the designer's BeginInit and EndInit: the values it sets raise no ValueChanged.</summary>
+        Private mInitializing As Boolean
+
         Private Sub BeginInit() Implements ISupportInitialize.BeginInit
+            mInitializing = True
         End Sub
 
         Private Sub EndInit() Implements ISupportInitialize.EndInit
+            mInitializing = False
         End Sub
 
         Public Property DateButtons() As CalendarCombo.DateButtonsCollection
@@ -742,7 +747,7 @@ Namespace Infragistics.Win.UltraWinSchedule
                 mOutside = Nothing
                 ShowFormat()
             End If
-            MyBase.OnValueChanged(e)
+            If Not mInitializing Then MyBase.OnValueChanged(e)
         End Sub
 
         ''' <summary>Digits and separators typed are the box's text, as in a text box.</summary>
