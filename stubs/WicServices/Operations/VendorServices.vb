@@ -1,7 +1,8 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.VendorServices: operations of the vendor service that neither 057's VendorService nor 059's VendorManager
 ' holds, written from their callers (the vendor windows of 040, 036 and 064), doing their work on the central
-' database through the vendor manager; the corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT.
+' database through the vendor manager; the corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT and
+' the vendors EBT Redemption Data picks from.
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -47,6 +48,17 @@ Namespace Global.WicServicesStandIn.Operations
             Dim xml As String = Nothing
             Call New Translator().WriteXMLResponse(New WIC.Vendor.VendorManager().GetPreviousVendorPrice(vendorId, pricelistdate), xml)
             Return xml
+        End Function
+
+        ''' <summary>The vendors EBT Redemption Data picks from (064 frmEBTRedemption binds VendorID and TradeName), by name.</summary>
+        Public Function GetRedemptionVendors() As DataSet
+            Dim vendors As New WIC.Vendor.dsEBTRedemption
+            Try
+                DBHelper.FillTable("SELECT VENDORID AS VendorID, TRADENAME AS TradeName FROM VENDOR ORDER BY TRADENAME", vendors.Tables("Vendor"))
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return vendors
         End Function
 
         Private Shared Function List(ByVal values() As Integer) As String
