@@ -191,4 +191,16 @@ Public Class VendorListOnlineJobTests
         Assert.NotEqual("", CStr(saved("StateWicId")))
     End Sub
 
+    ''' <summary>
+    ''' V11: Manage Event/Follow-up Groupings copies a grouped type's id and description by position (the first two
+    ''' columns), so a sub-tab's types come with EXTERNALID first.
+    ''' </summary>
+    <Fact>
+    Public Sub ASubTabsGroupedTypesComeWithTheirIdFirst()
+        Dim grouped As DataTable = New VendorServicesAgent().GetSubTabEventsFollowups(2).Tables("EventsFollowups")
+
+        Assert.Equal("EXTERNALID", grouped.Columns(0).ColumnName.ToUpperInvariant())
+        Assert.Equal("DESCRIPTION", grouped.Columns(1).ColumnName.ToUpperInvariant())
+    End Sub
+
 End Class
