@@ -8240,8 +8240,10 @@ CREATE TABLE COMPLIANCEBUYLISTCHECK (
 
 -- COMPLIANCEBUYPARTICIPANT: Mapping/ComplianceBuyParticipantMapping.vb
 CREATE TABLE COMPLIANCEBUYPARTICIPANT (
+    ComplianceBuyParticipantID int IDENTITY(1,1) NOT NULL,
     STATEWICID varchar(8) NOT NULL,
     FIRSTNAME varchar(20) NULL,
+    MiddleInitial varchar(1) NULL,
     LASTNAME varchar(25) NULL,
     DATEOFBIRTH datetime NULL,
     WICSTATUS varchar(1) NULL,
@@ -8250,7 +8252,41 @@ CREATE TABLE COMPLIANCEBUYPARTICIPANT (
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     HOUSEHOLDID varchar(8) NULL,
-    PRIMARY KEY (STATEWICID)
+    PRIMARY KEY (ComplianceBuyParticipantID)
+);
+
+-- ComplianceBuyInvestigator: the investigators who make compliance buys (059 VendorManager.GetComplianceBuyInvestigators
+-- and SaveComplianceBuyInvestigators: Manage Compliance Buys, Compliance Investigators; COMPLIANCEBUY names one by its id).
+CREATE TABLE ComplianceBuyInvestigator (
+    ComplianceBuyInvestigatorID int IDENTITY(1,1) NOT NULL,
+    FirstName varchar(20) NULL,
+    MiddleInitial varchar(1) NULL,
+    LastName varchar(25) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (ComplianceBuyInvestigatorID)
+);
+
+-- ComplianceBuyPackages and ComplianceBuyPackageDetails: the benefit packages of compliance buys, each a list of food
+-- distribution items with their quantity and benefit (059 VendorManager Get/Save/Update/DeleteComplianceBuyPackages).
+CREATE TABLE ComplianceBuyPackages (
+    PackageID int IDENTITY(1,1) NOT NULL,
+    Name varchar(50) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (PackageID)
+);
+CREATE TABLE ComplianceBuyPackageDetails (
+    PackageID int NOT NULL,
+    DistributionItemID int NOT NULL,
+    Quantity int NULL,
+    Instrument int NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL
 );
 
 -- CORPORATEPARENT: Mapping/CorporateParentMapping.vb

@@ -192,4 +192,29 @@ Public Class VendorListOnlineJobTests
         Assert.Contains("2031", ServiceInstance.VendorServices().GetHighRiskFiscalYears())
     End Sub
 
+    ''' <summary>V9: a compliance buy participant added in Compliance Participants is saved with a WIC id of its own and listed.</summary>
+    <Fact>
+    Public Sub AComplianceBuyParticipantIsSavedAndListed()
+        Dim participants As DataTable = ServiceInstance.VendorServices().GetComplianceBuyParticipants()
+        participants.Rows.Add(DBNull.Value, "Jane", "Q", "Buyer")
+
+        ServiceInstance.VendorServices().SaveComplianceBuyParticipants(participants.GetChanges())
+
+        Dim saved = ServiceInstance.VendorServices().GetComplianceBuyParticipants().Select("LastName = 'Buyer'").Single()
+        Assert.Equal("Jane Buyer", saved("Name"))
+        Assert.NotEqual("", CStr(saved("StateWicId")))
+    End Sub
+
+    ''' <summary>
+    ''' V11: Manage Event/Follow-up Groupings copies a grouped type's id and description by position (the first two
+    ''' columns), so a sub-tab's types come with EXTERNALID first.
+    ''' </summary>
+    <Fact>
+    Public Sub ASubTabsGroupedTypesComeWithTheirIdFirst()
+        Dim grouped As DataTable = New VendorServicesAgent().GetSubTabEventsFollowups(2).Tables("EventsFollowups")
+
+        Assert.Equal("EXTERNALID", grouped.Columns(0).ColumnName.ToUpperInvariant())
+        Assert.Equal("DESCRIPTION", grouped.Columns(1).ColumnName.ToUpperInvariant())
+    End Sub
+
 End Class

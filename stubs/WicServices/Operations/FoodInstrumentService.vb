@@ -1,12 +1,16 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
-' Operations.FoodInstrumentService: whether a household's EBT benefits are pending with the EBT processor (050
-' EBTIssuance, which the agent's offline branch calls; the Participant Folder asks it as it opens a participant of an EBT
-' clinic), as the Translator's XML of the mode's number that the agent reads; the EBT food categories and
-' subcategories (the EBT transaction history lists its items by them).
+' Operations.FoodInstrumentService: the food-instrument operations that no manager serves as the client calls them,
+' written from their callers: whether a household's EBT benefits are pending with the EBT processor (050 EBTIssuance,
+' which the agent's offline branch calls; the Participant Folder asks it as it opens a participant of an EBT clinic), as
+' the Translator's XML of the mode's number that the agent reads; the active food distribution items as one table (064
+' frmComplianceBuyManagement's benefit grids list each one's DESCRIPTION by its DISTRIBUTIONITEMID), the rows 050's
+' FoodDistributionItemMapping reads; the EBT categories and subcategories (064 frmEBTRedemption, the EBT transaction
+' history), as the agent's offline branch loads them (050 EbtCategories).
 
 Namespace Global.WicServicesStandIn.Operations
 
     Public Class FoodInstrumentService
+        Inherits WIC.Common.BusinessManagerBase
 
         Public Function EBTIssuanceIsHouseholdPendingByStateWICID(ByVal StateWICID As String) As String
             Return AsText(New WIC.FoodInstruments.EBTIssuance().IsHouseholdPendingByStateWICID(StateWICID))
@@ -16,7 +20,16 @@ Namespace Global.WicServicesStandIn.Operations
             Return AsText(New WIC.FoodInstruments.EBTIssuance().IsHouseholdPendingByHHID(HHid))
         End Function
 
-        ''' <summary>The EBT food categories and subcategories (050 EbtCategories, as the agent's offline branch loads them).</summary>
+        Public Function GetActiveFoodDistributionItems() As DataTable
+            Dim items As New DataTable("FOODDISTRIBUTIONITEM")
+            Try
+                DBHelper.FillTable("SELECT * FROM FOODDISTRIBUTIONITEM WHERE ACTIVE = 'Y' ORDER BY DESCRIPTION", items)
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return items
+        End Function
+
         Public Function GetEbtCatSubcats(ByVal LoadOnlyUnused As Boolean) As DataSet
             Dim categories As New WIC.FoodInstruments.EbtCategories(New WIC.FoodInstruments.dsFoodInstruments())
             categories.LoadCatSubcats(LoadOnlyUnused)

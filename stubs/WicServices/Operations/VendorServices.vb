@@ -2,7 +2,7 @@
 ' Operations.VendorServices: operations of the vendor service that neither 057's VendorService nor 059's VendorManager
 ' holds, written from their callers (the vendor windows of 040, 036 and 064, the reference utility's 066), doing their
 ' work on the central database through the vendor manager and 059's violation type and monitor area classes; the
-' corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT.
+' corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT and the vendors EBT Redemption Data picks from.
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -109,6 +109,17 @@ Namespace Global.WicServicesStandIn.Operations
             Dim data As New WIC.Vendor.dsMonitorArea()
             Call New WIC.Vendor.MonitorAreaWrapper(data).GetMonitorAreaData()
             Return data
+        End Function
+
+        ''' <summary>The vendors EBT Redemption Data picks from (064 frmEBTRedemption binds VendorID and TradeName), by name.</summary>
+        Public Function GetRedemptionVendors() As DataSet
+            Dim vendors As New WIC.Vendor.dsEBTRedemption
+            Try
+                DBHelper.FillTable("SELECT VENDORID AS VendorID, TRADENAME AS TradeName FROM VENDOR ORDER BY TRADENAME", vendors.Tables("Vendor"))
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return vendors
         End Function
 
         Private Shared Function List(ByVal values() As Integer) As String
