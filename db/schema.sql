@@ -10660,6 +10660,32 @@ CREATE TABLE CheckLayout (
     PRIMARY KEY (LayoutID)
 );
 
+-- CHECKLAYOUTFIELD, CHECKLAYOUTDETAIL, CHECKFONT: the fields a check prints, where and in which printer font each is
+-- printed on a layout (uspGetCheckLayout, uspSaveCheckLayoutDetail: 066 frmCheckLayoutConfiguration, 030 Startup).
+CREATE TABLE CHECKLAYOUTFIELD (
+    FIELDID int NOT NULL PRIMARY KEY,
+    DESCRIPTION varchar(50) NULL,
+    CHECKPROPERTYNAME varchar(50) NULL
+);
+CREATE TABLE CHECKLAYOUTDETAIL (
+    LAYOUTID int NOT NULL,
+    FIELDID int NOT NULL,
+    XPOSITION int NULL,
+    YPOSITION int NULL,
+    FONTID int NULL,
+    RIGHTJUSTIFIED varchar(1) NULL,
+    TESTCHARACTERS varchar(50) NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (LAYOUTID, FIELDID)
+);
+CREATE TABLE CHECKFONT (
+    FONTID int NOT NULL PRIMARY KEY,
+    FONTFAMILY varchar(50) NULL,
+    FONTDISPLAYSIZE varchar(10) NULL,
+    PRINTERFONTCODE varchar(100) NULL
+);
+
 -- VendorCertificationSteps: the authorization (certification) steps a vendor's application goes through, kept in
 -- Authorization Steps (064 frmVendorCertificationSteps, 059 VendorManager.SaveVendorCertificationSteps, whose INSERT,
 -- UPDATE and DELETE name these columns). A step is completed by an event (IsFollowup 'N') or a follow-up activity

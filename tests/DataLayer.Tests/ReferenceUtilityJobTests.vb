@@ -33,6 +33,19 @@ Public Class ReferenceUtilityJobTests
     End Sub
 
     <Fact>
+    Public Sub ACheckLayoutSavedIsReadBackWithItsFieldsPositions()
+        ' As the check layout window saves the shipped layout changed and reads it again (U1).
+        Dim layout As New WIC.FoodInstruments.CheckLayout With {.LayoutID = 1, .ChecksPerPage = 4, .CheckHeight = 1050, .CheckItemOffset = 50, .ModifyUserId = "tester", .ModifyDttm = Now}
+        layout.CheckLayoutDetails.Add(New WIC.FoodInstruments.CheckLayoutDetail With {.LayoutID = 1, .FieldID = 2, .XPosition = 120, .YPosition = 150, .FontID = 2})
+
+        Call New WIC.FoodInstruments.FoodInstrumentsManager().SaveCheckLayout(layout)
+
+        Dim saved As DataSet = New WIC.Utilities.SystemManager().GetSprocDataSet("uspGetCheckLayout", New String()() {})
+        Assert.Equal(4, CInt(saved.Tables(0).Rows(0)("ChecksPerPage")))
+        Assert.Equal(120, CInt(saved.Tables(4).Select("FieldID = 2").Single()("XPosition")))
+    End Sub
+
+    <Fact>
     Public Sub AWholesalerAddedWithItsNameAndAddressIsSavedAsAGroceryWholesaler()
         ' As the wholesaler window's Add saves one (U5): the fields it leaves empty are blank, the grocery kind is stored.
         Dim wholesaler As New WIC.Vendor.Wholesaler()
