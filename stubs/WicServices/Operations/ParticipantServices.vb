@@ -1,6 +1,7 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.ParticipantServices: operations of the participant service that the manager of the agent's offline branch
-' (055 ParticipantManager) holds under another name, and the program-in-use check of 007's programs window.
+' (055 ParticipantManager) holds under another name, the program-in-use check of 007's programs window, and the
+' waiting-list eligibility profiles the reference utility lists (066 frmMaintainWaitingListProfiles).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -24,6 +25,17 @@ Namespace Global.WicServicesStandIn.Operations
             Dim items As New WIC.Participant.ReferralContactItems()
             DBHelper.Search(WIC.Participant.Mapping.ReferralContactItemMapping.GetMappings(), items, filters)
             Return items.Count > 0
+        End Function
+
+        ''' <summary>Every waiting-list eligibility profile, read by the profile's mapping (the window reads them with the Translator).</summary>
+        Public Function GetAllWaitingListProfiles() As WIC.Participant.WaitingListEligibilityProfiles
+            Dim profiles As New WIC.Participant.WaitingListEligibilityProfiles()
+            Try
+                DBHelper.Search(WIC.Participant.Mapping.WaitingListEligibilityProfileMapping.GetMappings(), profiles)
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return profiles
         End Function
 
     End Class

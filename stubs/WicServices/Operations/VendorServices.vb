@@ -1,7 +1,7 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.VendorServices: operations of the vendor service that neither 057's VendorService nor 059's VendorManager
 ' holds, written from their callers (the vendor windows of 040, 036 and 064, the reference utility's 066), doing their
-' work on the central database through the vendor manager and 059's violation type and monitor area classes.
+' work on the central database through the vendor manager and 059's violation type, monitor area and notification classes.
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -92,6 +92,21 @@ Namespace Global.WicServicesStandIn.Operations
             Dim data As New WIC.Vendor.dsMonitorArea()
             Call New WIC.Vendor.MonitorAreaWrapper(data).GetMonitorAreaData()
             Return data
+        End Function
+
+        ''' <summary>The e-mail notification list (066 frmNotification), by 059's EBTNotification.</summary>
+        Public Function GetEBTNotification() As DataSet
+            Dim notifications As New WIC.Vendor.EBTNotification(New WIC.Vendor.dsEBTNotification())
+            notifications.LoadEBTNotification()
+            Return notifications.DataSet
+        End Function
+
+        ''' <summary>The notifications added, changed and deleted (each row's flag) saved, and the list read back.</summary>
+        Public Function SaveEBTNotification(ByVal dsXML As String) As DataSet
+            Dim sent As New WIC.Vendor.dsEBTNotification()
+            sent.ReadXml(New StringReader(dsXML))
+            Call New WIC.Vendor.EBTNotification(sent).SaveEBTNotification()
+            Return GetEBTNotification()
         End Function
 
         Private Shared Function List(ByVal values() As Integer) As String
