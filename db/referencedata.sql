@@ -490,6 +490,7 @@ INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES (
 INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('ComplaintType', '2024-01-01');
 INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('ViolationType', '2024-01-01');
 INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('MonitorArea', '2024-01-01');
+INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('RequiredFields', '2024-01-01');
 
 -- The state business rules the start reads.
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UseLocalMIMETOServer', 'Y', 'Clinics work on local (MIMETO) servers');
@@ -931,6 +932,12 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 -- The approved product list types a UPC is on (066 frmUPCs lists them to pick from).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('APLTYPE', '1', 'Retail foods', 1, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('APLTYPE', '2', 'Infant formula', 2, 'Y', 'Y', 'N');
+-- REQUIREDFIELDS: the certification fields the state may make required, by WIC category and certification (C) or VOC
+-- certification (V), none required (066 frmManageRequiredFields moves them; 062 ctlDemographics asks by feature).
+INSERT INTO REQUIREDFIELDS (FieldID, Feature, WICCategory, DisplayText, CertificationType, Required) VALUES (1, 'NumWICPregnancies', 'P', 'Number of WIC pregnancies', 'C', 'N');
+INSERT INTO REQUIREDFIELDS (FieldID, Feature, WICCategory, DisplayText, CertificationType, Required) VALUES (2, 'NumWICPregnancies', 'P', 'Number of WIC pregnancies', 'V', 'N');
+INSERT INTO REQUIREDFIELDS (FieldID, Feature, WICCategory, DisplayText, CertificationType, Required) VALUES (3, 'BirthFacility', 'I', 'Birth facility', 'C', 'N');
+INSERT INTO REQUIREDFIELDS (FieldID, Feature, WICCategory, DisplayText, CertificationType, Required) VALUES (4, 'BirthHeight', 'I', 'Birth length', 'C', 'N');
 
 -- AGECATEGORY-keyed food packages: BASEFOODCATEGORY, FOODITEM, FOODDISTRIBUTIONITEM, ITEMPURCHASESIZE, BaseFoodCategoryLimits (milk, cereal, formula).
 INSERT INTO BASEFOODCATEGORY (BASEFOODCATEGORYID, DESCRIPTION, SORTVALUE, CREATEUSERID, CREATEDTTM) VALUES ('1', 'Milk', 1, 'setup', '2024-01-01');
