@@ -10644,6 +10644,21 @@ CREATE TABLE OfflineClinicFlag (
     PRIMARY KEY (AgencyID, ServiceSiteID)
 );
 
+-- VENDORLOGO: the images and logos the state keeps for its letters (066 frmMaintainImagesAndLogos through 059
+-- VendorManager.GetLogo / SaveLogo / DeleteLogo / CheckLogoParameters and their procedures): the compressed image and
+-- its SHA-512 hash.
+CREATE TABLE VENDORLOGO (
+    LOGOID int NOT NULL PRIMARY KEY,
+    DESCRIPTION varchar(100) NULL,
+    CONTENTS varbinary(8000) NULL,
+    SHA512HASH varbinary(64) NULL,
+    ISACTIVE bit NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL
+);
+
 -- CheckLayout: the state's check print layouts; ParticipantList (030 Startup) asks FoodInstrumentsManager
 -- .DoesStateUseCustomLayout whether a row has UseCheckLayout = 'Y' before it writes CheckDocumentCustom.xml.
 CREATE TABLE CheckLayout (

@@ -650,7 +650,8 @@ Public Class frmMaintainImagesAndLogos
                             .Text = "Delete"
                             .UseColumnTextForButtonValue = True
                             .DisplayIndex = 4
-                            .Width = DeleteColumnWidth
+                            ' Not below the column's minimum, as Windows Forms takes it (Mono refuses a smaller width).
+                            .Width = Math.Max(DeleteColumnWidth, .MinimumWidth)
                             .SortMode = DataGridViewColumnSortMode.NotSortable
                             .Visible = False
                         End With

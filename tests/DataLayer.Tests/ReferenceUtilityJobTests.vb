@@ -46,6 +46,17 @@ Public Class ReferenceUtilityJobTests
     End Sub
 
     <Fact>
+    Public Sub ALogoAddedIsListedWithItsImage()
+        ' As the images and logos window adds one and opens it again (U6).
+        Dim manager As New WIC.Vendor.VendorManager()
+        Dim id As String = manager.SaveLogo(Nothing, "State seal", New Byte() {1, 2, 3}, Nothing, New Byte() {9, 9}, True, "tester")
+
+        Dim logo As DataRow = manager.GetLogo(id, True, False).Tables("VendorLogo").Rows(0)
+        Assert.Equal("State seal", logo("DESCRIPTION"))
+        Assert.Equal(New Byte() {1, 2, 3}, CType(logo("CONTENTS"), Byte()))
+    End Sub
+
+    <Fact>
     Public Sub AWholesalerAddedWithItsNameAndAddressIsSavedAsAGroceryWholesaler()
         ' As the wholesaler window's Add saves one (U5): the fields it leaves empty are blank, the grocery kind is stored.
         Dim wholesaler As New WIC.Vendor.Wholesaler()
