@@ -10655,6 +10655,21 @@ CREATE TABLE OfflineClinicFlag (
     PRIMARY KEY (AgencyID, ServiceSiteID)
 );
 
+-- VENDORLOGO: the images and logos the state keeps for its letters (066 frmMaintainImagesAndLogos through 059
+-- VendorManager.GetLogo / SaveLogo / DeleteLogo / CheckLogoParameters and their procedures): the compressed image and
+-- its SHA-512 hash.
+CREATE TABLE VENDORLOGO (
+    LOGOID int NOT NULL PRIMARY KEY,
+    DESCRIPTION varchar(100) NULL,
+    CONTENTS varbinary(8000) NULL,
+    SHA512HASH varbinary(64) NULL,
+    ISACTIVE bit NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL
+);
+
 -- CheckLayout: the state's check print layouts; ParticipantList (030 Startup) asks FoodInstrumentsManager
 -- .DoesStateUseCustomLayout whether a row has UseCheckLayout = 'Y' before it writes CheckDocumentCustom.xml.
 CREATE TABLE CheckLayout (
@@ -10669,6 +10684,32 @@ CREATE TABLE CheckLayout (
     ModifyUserId varchar(20) NULL,
     ModifyDttm datetime NULL,
     PRIMARY KEY (LayoutID)
+);
+
+-- CHECKLAYOUTFIELD, CHECKLAYOUTDETAIL, CHECKFONT: the fields a check prints, where and in which printer font each is
+-- printed on a layout (uspGetCheckLayout, uspSaveCheckLayoutDetail: 066 frmCheckLayoutConfiguration, 030 Startup).
+CREATE TABLE CHECKLAYOUTFIELD (
+    FIELDID int NOT NULL PRIMARY KEY,
+    DESCRIPTION varchar(50) NULL,
+    CHECKPROPERTYNAME varchar(50) NULL
+);
+CREATE TABLE CHECKLAYOUTDETAIL (
+    LAYOUTID int NOT NULL,
+    FIELDID int NOT NULL,
+    XPOSITION int NULL,
+    YPOSITION int NULL,
+    FONTID int NULL,
+    RIGHTJUSTIFIED varchar(1) NULL,
+    TESTCHARACTERS varchar(50) NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (LAYOUTID, FIELDID)
+);
+CREATE TABLE CHECKFONT (
+    FONTID int NOT NULL PRIMARY KEY,
+    FONTFAMILY varchar(50) NULL,
+    FONTDISPLAYSIZE varchar(10) NULL,
+    PRINTERFONTCODE varchar(100) NULL
 );
 
 -- VendorCertificationSteps: the authorization (certification) steps a vendor's application goes through, kept in

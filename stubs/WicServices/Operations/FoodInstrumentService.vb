@@ -5,7 +5,8 @@
 ' the Translator's XML of the mode's number that the agent reads; the active food distribution items as one table (064
 ' frmComplianceBuyManagement's benefit grids list each one's DESCRIPTION by its DISTRIBUTIONITEMID), the rows 050's
 ' FoodDistributionItemMapping reads; the EBT categories and subcategories (064 frmEBTRedemption, the EBT transaction
-' history), as the agent's offline branch loads them (050 EbtCategories).
+' history, 066 frmCatSubcatMaint), as the agent's offline branch loads them (050 EbtCategories), and their save
+' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read the saved data set back).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -33,6 +34,14 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function GetEbtCatSubcats(ByVal LoadOnlyUnused As Boolean) As DataSet
             Dim categories As New WIC.FoodInstruments.EbtCategories(New WIC.FoodInstruments.dsFoodInstruments())
             categories.LoadCatSubcats(LoadOnlyUnused)
+            Return categories.DataSet
+        End Function
+
+        Public Function SaveEBTCatsSubcats(ByVal dsXML As String) As DataSet
+            Dim data As New WIC.FoodInstruments.dsFoodInstruments()
+            data.ReadXml(New IO.StringReader(dsXML))
+            Dim categories As New WIC.FoodInstruments.EbtCategories(data)
+            categories.SaveCatSubcats()
             Return categories.DataSet
         End Function
 

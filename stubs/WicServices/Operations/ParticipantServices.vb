@@ -1,6 +1,7 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.ParticipantServices: operations of the participant service that the manager of the agent's offline branch
-' (055 ParticipantManager) holds under another name, and the program-in-use check of 007's programs window; the
+' (055 ParticipantManager) holds under another name, the program-in-use check of 007's programs window, and the
+' waiting-list eligibility profiles the reference utility lists (066 frmMaintainWaitingListProfiles); the
 ' household's EBT account as the server keeps it with the EBT processor (062 frmEBTHouseholdDemo, F7): loaded from and
 ' saved to the processor (stand-in: EbtProcessor) through 055's EBTHouseholdAccount messages and 052's
 ' QUALATIATransaction (and the cards' history and bad PIN count), the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
@@ -110,6 +111,17 @@ Namespace Global.WicServicesStandIn.Operations
             Dim info As New Ralrivel.PrineTix.QUALATIAConnectionInfo(New Ralrivel.PrineTix.dsQUALATIAConnectionInfo())
             info.LoadConnectionInfo()
             Return info
+        End Function
+
+        ''' <summary>Every waiting-list eligibility profile, read by the profile's mapping (the window reads them with the Translator).</summary>
+        Public Function GetAllWaitingListProfiles() As WIC.Participant.WaitingListEligibilityProfiles
+            Dim profiles As New WIC.Participant.WaitingListEligibilityProfiles()
+            Try
+                DBHelper.Search(WIC.Participant.Mapping.WaitingListEligibilityProfileMapping.GetMappings(), profiles)
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return profiles
         End Function
 
     End Class
