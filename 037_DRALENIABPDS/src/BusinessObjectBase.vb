@@ -31,6 +31,65 @@ End Class
 <Serializable()> _
 Public Class BusinessObjectCollection
     Inherits ArrayList
+    Implements System.ComponentModel.ITypedList
+
+    ''' <summary>
+    ''' The properties a list bound to the collection shows (a combo's DisplayMember and ValueMember, a grid's columns):
+    ''' those of its typed Item (else of its first business object), and an item of another type (the "(all)" text a
+    ''' window puts first) shows and gives itself, as the .NET Framework binds them. Mono's binding takes the properties
+    ''' of the first item, whatever it is, and fails on an item of another type.
+    ''' </summary>
+    Public Function GetItemProperties(ByVal listAccessors() As System.ComponentModel.PropertyDescriptor) As System.ComponentModel.PropertyDescriptorCollection Implements System.ComponentModel.ITypedList.GetItemProperties
+        Dim itemType As Type = Me.GetType().GetProperty("Item", New Type() {GetType(Integer)}).PropertyType
+        If itemType Is GetType(BusinessObject) Then itemType = If(Me.OfType(Of BusinessObject)().FirstOrDefault()?.GetType(), itemType)
+        Return New System.ComponentModel.PropertyDescriptorCollection(System.ComponentModel.TypeDescriptor.GetProperties(itemType, New Attribute() {System.ComponentModel.BrowsableAttribute.Yes}).Cast(Of System.ComponentModel.PropertyDescriptor)().Select(Function(p) New ItemProperty(p)).ToArray())
+    End Function
+
+    Public Function GetListName(ByVal listAccessors() As System.ComponentModel.PropertyDescriptor) As String Implements System.ComponentModel.ITypedList.GetListName
+        Return ""
+    End Function
+
+    ''' <summary>A property of the items; an item of another type is its own value.</summary>
+    Private Class ItemProperty
+        Inherits System.ComponentModel.PropertyDescriptor
+        Private ReadOnly mProperty As System.ComponentModel.PropertyDescriptor
+
+        Public Sub New(ByVal itemProperty As System.ComponentModel.PropertyDescriptor)
+            MyBase.New(itemProperty)
+            mProperty = itemProperty
+        End Sub
+
+        Public Overrides Function GetValue(ByVal component As Object) As Object
+            Return If(mProperty.ComponentType.IsInstanceOfType(component), mProperty.GetValue(component), component)
+        End Function
+        Public Overrides Sub SetValue(ByVal component As Object, ByVal value As Object)
+            mProperty.SetValue(component, value)
+        End Sub
+        Public Overrides Function CanResetValue(ByVal component As Object) As Boolean
+            Return mProperty.ComponentType.IsInstanceOfType(component) AndAlso mProperty.CanResetValue(component)
+        End Function
+        Public Overrides Sub ResetValue(ByVal component As Object)
+            mProperty.ResetValue(component)
+        End Sub
+        Public Overrides Function ShouldSerializeValue(ByVal component As Object) As Boolean
+            Return mProperty.ComponentType.IsInstanceOfType(component) AndAlso mProperty.ShouldSerializeValue(component)
+        End Function
+        Public Overrides ReadOnly Property ComponentType As Type
+            Get
+                Return mProperty.ComponentType
+            End Get
+        End Property
+        Public Overrides ReadOnly Property IsReadOnly As Boolean
+            Get
+                Return mProperty.IsReadOnly
+            End Get
+        End Property
+        Public Overrides ReadOnly Property PropertyType As Type
+            Get
+                Return mProperty.PropertyType
+            End Get
+        End Property
+    End Class
 
     ''' <summary>
     ''' Reads cast to BusinessObject. An item added through the base ArrayList members that is
