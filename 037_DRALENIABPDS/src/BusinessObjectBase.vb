@@ -45,8 +45,9 @@ Public Class BusinessObjectCollection
         Return New System.ComponentModel.PropertyDescriptorCollection(System.ComponentModel.TypeDescriptor.GetProperties(itemType, New Attribute() {System.ComponentModel.BrowsableAttribute.Yes}).Cast(Of System.ComponentModel.PropertyDescriptor)().Select(Function(p) New ItemProperty(p)).ToArray())
     End Function
 
+    ''' <summary>The collection's type name, which a grid's table style maps (as for a list of no ITypedList).</summary>
     Public Function GetListName(ByVal listAccessors() As System.ComponentModel.PropertyDescriptor) As String Implements System.ComponentModel.ITypedList.GetListName
-        Return ""
+        Return Me.GetType().Name
     End Function
 
     ''' <summary>A property of the items; an item of another type is its own value.</summary>
