@@ -236,6 +236,17 @@ Namespace Infragistics.Win.UltraWinEditors
             End Get
         End Property
 
+        ''' <summary>Text the code sets is taken as the number shown, as typed text is (a cleared box reads 0 again).</summary>
+        Public Overrides Property Text() As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(ByVal value As String)
+                MyBase.Text = value
+                If Not mValidating Then ValidateEditText()
+            End Set
+        End Property
+
         Public Sub SelectAll()
             [Select](0, Text.Length)
         End Sub
