@@ -151,8 +151,11 @@ Namespace Global.WicServicesStandIn
                     WriteElement(writer, operation & "Result", ns, ToWire(result, wire), wire)
                 ElseIf proxy IsNot Nothing AndAlso proxy.ReturnType Is GetType(String) Then
                     ' A manager's Sub that serves an operation answering text has done its work: the empty text, which
-                    ' the callers read as success (Recalculation).
-                    WriteElement(writer, operation & "Result", ns, ToWire("", GetType(String)), GetType(String))
+                    ' the callers read as success (Recalculation); one that saves a business object it takes ByRef
+                    ' answers the object saved, which the caller reads back (SaveMedicalClinic).
+                    Dim saved As Integer = Array.FindIndex(parameters, Function(q) q.ParameterType.IsByRef AndAlso GetType(BusinessObject).IsAssignableFrom(q.ParameterType.GetElementType()))
+                    Dim answer As Object = If(saved >= 0 AndAlso Not proxy.GetParameters().Any(Function(q) q.ParameterType.IsByRef), values(saved), "")
+                    WriteElement(writer, operation & "Result", ns, ToWire(answer, GetType(String)), GetType(String))
                 End If
                 Dim proxyOut() As ParameterInfo = If(proxy Is Nothing, parameters, proxy.GetParameters()).Where(Function(q) q.ParameterType.IsByRef).ToArray()
                 Dim k As Integer = 0

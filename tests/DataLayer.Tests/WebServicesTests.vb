@@ -39,6 +39,23 @@ Public Class WebServicesTests
         Assert.Equal(HttpStatusCode.Unauthorized, CType(refused.Response, HttpWebResponse).StatusCode)
     End Sub
 
+    ''' <summary>Y2: a medical clinic added online comes back from the save with the id it was stored under.</summary>
+    <Fact>
+    Public Sub AMedicalClinicSavedOnlineComesBackWithItsId()
+        Dim clinic As New WIC.Participant.MedicalClinic()
+        clinic.AgencyID = "010"
+        clinic.MedicalClinicName = "RIVERSIDE FAMILY HEALTH"
+        clinic.IsActive = True
+        Dim xml As String = Nothing
+        Call New Translator().toXML(clinic, xml)
+
+        Dim saved As New WIC.Participant.MedicalClinic()
+        Call New Translator().fromXML(ServiceInstance.ParticipantServices().SaveMedicalClinic(xml), CType(saved, Object))
+
+        Assert.True(saved.MedicalClinicId > 0)
+        Assert.Equal("RIVERSIDE FAMILY HEALTH", saved.MedicalClinicName)
+    End Sub
+
     <Fact>
     Public Sub SelectClinicFindsAClinicOnlineUnlessTheCentralDatabaseFlagsItOffline()
         ' What Select Clinic (X3) asks: North Clinic has no offline flag, here or at the central server.
