@@ -131,7 +131,7 @@ Public Class frmViewLog
             End Select
             ' A multiline TextBox breaks lines only on CR LF, so bare LF breaks are widened here;
             ' without this the log would show as one long line.
-            txtEventLog.Text = mTextToDisplay.ToString.Replace(vbLf, vbCrLf)
+            txtEventLog.Text = mTextToDisplay.ToString.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
 
             log = New EventLogItem()
             ' The saved copy goes the other way, to LF only, so the stored text is the same

@@ -370,6 +370,8 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
                     Dim dt As DateTime
                     Dim t As String = Text.Trim()
                     If t = "" Then Return DBNull.Value
+                    ' A time edited as a time gives it as shown, "09:30 AM" (018's class time is sent so; 064 parses it).
+                    If mEditAs = EditAsType.Time Then Return GetText(MaskMode.IncludeLiterals)
                     If mDateFormat <> "" AndAlso DateTime.TryParseExact(t, mDateFormat, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, dt) Then Return dt
                     If DateTime.TryParse(t, dt) Then Return dt
                     Return DBNull.Value

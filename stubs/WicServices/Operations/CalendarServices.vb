@@ -56,6 +56,11 @@ Namespace Global.WicServicesStandIn.Operations
             Return log
         End Function
 
+        ''' <summary>018 frmDefineClasses: every resource schedule of the clinic (the window keeps those from today on).</summary>
+        Public Function GetResourceSchedules(ByVal agencyId As String, ByVal clinicId As String) As ResourceSchedules
+            Return New CalendarManager().GetResourceSchedules(agencyId, clinicId, DateTime.MinValue, DateTime.MinValue)
+        End Function
+
         ''' <summary>018 frmToggleDayAsHoliday, Apply to Agency: the date a holiday of each clinic given.</summary>
         Public Sub SaveHolidays(ByVal agencyId As String, ByVal clinics() As Object, ByVal holidayDate As Date, ByVal description As String)
             Dim manager As New CalendarManager()
