@@ -11903,3 +11903,28 @@ FROM FOODINSTRUMENT f
 JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
 LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID
 LEFT JOIN VENDOR v ON v.VENDORID = f.VENDORID;
+
+-- RetailItems: the retail items price lists are kept by (064 frmManageRetailItems; 059 VendorManager.SaveRetailItems);
+-- Template, TemplateItem: the price-list templates that hold them (the save drops inactive items from active ones).
+CREATE TABLE RetailItems (
+    RetailItemID int IDENTITY(1,1) NOT NULL,
+    DistributionItemID int NULL,
+    Description varchar(100) NULL,
+    Size decimal(18,2) NULL,
+    Active varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (RetailItemID)
+);
+CREATE TABLE Template (
+    TemplateId int IDENTITY(1,1) NOT NULL,
+    Active varchar(1) NULL,
+    PRIMARY KEY (TemplateId)
+);
+CREATE TABLE TemplateItem (
+    TemplateId int NOT NULL,
+    RetailItemId int NOT NULL,
+    PRIMARY KEY (TemplateId, RetailItemId)
+);

@@ -2,8 +2,8 @@
 ' Operations.VendorServices: operations of the vendor service that neither 057's VendorService nor 059's VendorManager
 ' holds, written from their callers (the vendor windows of 040, 036 and 064, the reference utility's 066), doing their
 ' work on the central database through the vendor manager and 059's violation type, monitor area and notification
-' classes; the corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT and the vendors EBT Redemption
-' Data picks from.
+' classes; the corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT, the vendors EBT Redemption
+' Data picks from and the retail items (064 frmManageRetailItems).
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -136,6 +136,17 @@ Namespace Global.WicServicesStandIn.Operations
             sent.ReadXml(New StringReader(dsXML))
             Call New WIC.Vendor.EBTNotification(sent).SaveEBTNotification()
             Return GetEBTNotification()
+        End Function
+
+        ''' <summary>The retail items (064 frmManageRetailItems: id, distribution item, description, size, active), by description.</summary>
+        Public Function GetRetailItems() As DataTable
+            Dim items As New DataTable("RetailItems")
+            Try
+                DBHelper.FillTable("SELECT RetailItemID, DistributionItemID, Description, Size, Active FROM RetailItems ORDER BY Description", items)
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return items
         End Function
 
         Private Shared Function List(ByVal values() As Integer) As String
