@@ -28,7 +28,7 @@ Public Class frmAbove50PercentVendors
     Private mAbove50PercentVendorsWorkerCompleted As Boolean
     Private mUserNotAllowedToClose As Boolean
     Private mDataGridUpdated As Boolean
-    Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Friend WithEvents HelpProvider1 As New System.Windows.Forms.HelpProvider
 
     Private Declare Function GetSystemMenu Lib "user32" (ByVal hWnd As IntPtr, ByVal bRevert As Boolean) As IntPtr
     Private Declare Function GetMenuItemCount Lib "user32" (ByVal hMenu As IntPtr) As Integer
