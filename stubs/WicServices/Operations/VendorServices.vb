@@ -3,7 +3,7 @@
 ' holds, written from their callers (the vendor windows of 040, 036 and 064, the reference utility's 066), doing their
 ' work on the central database through the vendor manager and 059's violation type, monitor area and notification
 ' classes; the corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT, the vendors EBT Redemption
-' Data picks from and the retail items (064 frmManageRetailItems).
+' Data picks from, the retail items (064 frmManageRetailItems) and the vendors' above-50% flags (064 frmAbove50PercentVendors).
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -148,6 +148,42 @@ Namespace Global.WicServicesStandIn.Operations
             End Try
             Return items
         End Function
+
+        ''' <summary>The vendors 064 frmAbove50PercentVendors filters and marks: ids, names, place, store type, peer group,
+        ''' corporate parent, annual (WIC) food sales and the above-50% flag, as Above50PercentVendor's columns name them.</summary>
+        Public Function GetVendorData() As DataSet
+            Dim vendors As New DataTable("Vendors")
+            Try
+                DBHelper.FillTable("SELECT l.VENDORID AS VendorID, l.STAMPNUMBER AS StampID, l.COUNTYCD AS CountyID, l.CITY AS CityID, " &
+                    "l.STORETYPEID AS StoreTypeID, l.PEERGROUP AS PeerGroupID, l.CORPORATEPARENTID AS CorporateParentID, l.TRADENAME AS VendorName, " &
+                    "l.NAME AS CountyName, l.CITY AS CityName, l.PHYSICALZIPCODE AS ZIP, st.DESCRIPTION AS StoreTypeDescription, " &
+                    "l.PEERGROUPDESCRIPTION AS PeerGroupDescription, l.CORPORATEPARENTNAME AS CorporateParentName, v.ANNUALFOODSALES AS AnnualFoodSales, " &
+                    "v.ANNUALWICFOODSALES AS AnnualWicFoodSales, COALESCE(v.Above50PercentVendor, 'N') AS Above50PercentVendor " &
+                    "FROM V_VENDORLIST l JOIN VENDOR v ON v.VENDORID = l.VENDORID LEFT JOIN STORETYPE st ON st.STORETYPEID = l.STORETYPEID ORDER BY l.TRADENAME", vendors)
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Dim data As New DataSet()
+            data.Tables.Add(vendors)
+            Return data
+        End Function
+
+        ''' <summary>Sets a vendor's above-50% flag from the Above50PercentVendor.Data the window sends (its VendorID and flag).</summary>
+        Public Sub EditVendor(ByVal vendorXml As String)
+            Dim doc As New Xml.XmlDocument()
+            doc.LoadXml(vendorXml)
+            Try
+                Using command As New SqlClient.SqlCommand("UPDATE VENDOR SET Above50PercentVendor = @p0, MODIFYUSERID = @p1, MODIFYDTTM = GETDATE() WHERE VENDORID = @p2", CType(DBHelper.DatabaseConnection, SqlClient.SqlConnection))
+                    command.Parameters.AddWithValue("@p0", doc.SelectSingleNode("//Above50PercentVendor").InnerText)
+                    command.Parameters.AddWithValue("@p1", DBHelper.User)
+                    command.Parameters.AddWithValue("@p2", doc.SelectSingleNode("//VendorID").InnerText)
+                    If command.Connection.State <> ConnectionState.Open Then command.Connection.Open()
+                    command.ExecuteNonQuery()
+                End Using
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+        End Sub
 
         Private Shared Function List(ByVal values() As Integer) As String
             If values Is Nothing Then Return Nothing
