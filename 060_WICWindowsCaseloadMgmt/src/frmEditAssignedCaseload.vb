@@ -98,18 +98,6 @@ Partial Public Class frmEditAssignedCaseload
             Me.Text = "Edit Assigned Caseload(Agency) " & mAgencyId
         End If
 
-        ' A clinic or agency with no caseload kept yet gets a row for each WIC category (those the Assigned
-        ' Caseload list shows), to be saved as new.
-        If statuses.Count = 0 Then
-            For Each wicStatus As String In New String() {"P", "B", "N", "I", "C"}
-                Dim status As Object = If(ForClinic, CObj(New ClinicStatusAssignedCaseLoad), New StatusAssignedCaseLoad)
-                status.AgencyId = mAgencyId
-                If ForClinic Then status.ServiceSiteId = mClinicId
-                status.WicStatus = wicStatus
-                statuses.Add(status)
-            Next
-        End If
-
         mStatusTable = New DataTable(TableMappingName)
         mStatusTable.Columns.Add(StatusColumnName, GetType(String)).ReadOnly = True
         mStatusTable.Columns.Add(BreastfeedingColumnName, GetType(Boolean)).ReadOnly = True
@@ -190,8 +178,6 @@ Partial Public Class frmEditAssignedCaseload
             For i As Integer = 0 To statuses.Count - 1
                 statuses(i).AssignedCaseLoad = CInt(mStatusTable.Rows(i)(AssignedColumnName))
             Next
-            assigned.AgencyId = mAgencyId
-            If ForClinic Then mClinicCaseLoad.ClinicAssignedCaseLoad.ClinicId = mClinicId
             assigned.TotalAssignedCaseLoad = TotalOfStatuses()
 
             If ForClinic Then

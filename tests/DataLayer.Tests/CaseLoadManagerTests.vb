@@ -97,13 +97,14 @@ Public Class EnrolledVsCaseloadAssignedJobTests
 
     <Fact>
     Public Sub TheMonthsReportHoldsTheClinicsAssignedCaseloadAndItsEnrolledMembers()
-        ' The Central Clinic's caseload: 40 pregnant women; one pregnant member certified this month, in Capital City.
-        Dim caseload As New ClinicCaseLoad
-        caseload.ClinicAssignedCaseLoad.AgencyId = "010" : caseload.ClinicAssignedCaseLoad.ClinicId = "011" : caseload.ClinicAssignedCaseLoad.TotalAssignedCaseLoad = 40
-        Dim pregnant As New ClinicStatusAssignedCaseLoad
-        pregnant.AgencyId = "010" : pregnant.ServiceSiteId = "011" : pregnant.WicStatus = "P" : pregnant.AssignedCaseLoad = 40
-        caseload.ClinicStatusAssignedCaseLoads.Add(pregnant)
+        ' The Central Clinic's caseload, edited as the window does: 40 pregnant women; one pregnant member certified this
+        ' month, in Capital City.
         Dim participants As New WIC.Participant.ParticipantManager
+        Dim caseload As ClinicCaseLoad = participants.GetClinicCaseLoad("010", "011")
+        For Each status As ClinicStatusAssignedCaseLoad In caseload.ClinicStatusAssignedCaseLoads
+            If status.WicStatus = "P" Then status.AssignedCaseLoad = 40
+        Next
+        caseload.ClinicAssignedCaseLoad.TotalAssignedCaseLoad = 40
         participants.SaveClinicCaseLoad(caseload)
         AddHousehold("H0000001")
         AddMember("Z0000001", "H0000001", "ANA", Today.AddYears(-25), "P", 1, Today.AddMonths(6))
