@@ -282,6 +282,12 @@ Namespace Infragistics.Win.UltraWinEditors
             End Try
         End Sub
 
+        ''' <summary>Typed text is taken on leaving, as Windows does (Mono's NumericUpDown only redraws the old value).</summary>
+        Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+            If UserEdit Then ValidateEditText()
+            MyBase.OnLostFocus(e)
+        End Sub
+
         Protected Overrides Sub UpdateEditText()
             If mIsNull Then
                 If Text <> "" Then Text = ""
