@@ -72,9 +72,9 @@ Public Class AssignedCaseloadJobTests
     <Fact>
     Public Sub EachClinicIsListedWithTheCaseloadAssignedToItByCategory()
         Dim helper = mServer.NewHelper()
-        helper.ExecuteNonQuery("INSERT INTO ASSIGNEDCASELOADSS (AGENCYID, SERVICESITEID, TOTALASSIGNEDCASELOAD) VALUES ('010', '011', 300)")
-        helper.ExecuteNonQuery("INSERT INTO STATUSASSIGNEDCASELOADSS (AGENCYID, SERVICESITEID, WICSTATUS, ASSIGNEDCASELOAD) VALUES ('010', '011', 'P', 100)")
-        helper.ExecuteNonQuery("INSERT INTO STATUSASSIGNEDCASELOADSS (AGENCYID, SERVICESITEID, WICSTATUS, ASSIGNEDCASELOAD) VALUES ('010', '011', 'C', 200)")
+        helper.ExecuteNonQuery("UPDATE ASSIGNEDCASELOADSS SET TOTALASSIGNEDCASELOAD = 300 WHERE AGENCYID = '010' AND SERVICESITEID = '011'")
+        helper.ExecuteNonQuery("UPDATE STATUSASSIGNEDCASELOADSS SET ASSIGNEDCASELOAD = 100 WHERE AGENCYID = '010' AND SERVICESITEID = '011' AND WICSTATUS = 'P'")
+        helper.ExecuteNonQuery("UPDATE STATUSASSIGNEDCASELOADSS SET ASSIGNEDCASELOAD = 200 WHERE AGENCYID = '010' AND SERVICESITEID = '011' AND WICSTATUS = 'C'")
 
         Dim clinics = New WIC.Participant.ParticipantManager().GetClinicCaseLoadListItems(String.Empty, String.Empty).Cast(Of ClinicCaseLoadListItem)().ToList()
 
