@@ -1539,19 +1539,25 @@ CREATE TABLE V_INITIAL_CERTIFICATION_PROCESSING_STANDARDS (
     Telephone1 varchar(10) NULL
 );
 
--- V_KEPT_VS_MISSED_APPOINTMENT (a view in the product; a table here): WIC/Calendar/Mapping/KeptVsMissedAppointmentsListItemMapping.vb
-CREATE TABLE V_KEPT_VS_MISSED_APPOINTMENT (
-    AgencyId varchar(3) NULL,
-    ClinicId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    AppointmentDate datetime NULL,
-    AppointmentTypeId int NULL,
-    AppointmentDescription varchar(50) NULL,
-    AppointmentKept int NULL,
-    AppointmentMissed int NULL,
-    ConfirmedAppointmentKept int NULL,
-    ConfirmedAppointmentMissed int NULL
-);
+-- V_KEPT_VS_MISSED_APPOINTMENT: the query text of the Kept vs. Missed Appointments report (043
+-- CalendarManager.GetKeptVsMissedAppointmentList reads its SQLTEXT and fills {STARTDATE}, {ENDDATE}, {AGENCYID} and
+-- {SERVICESITEID}, one clinic a run). The text: for each day and appointment type of the clinic's appointments in the
+-- range, how many were kept and how many missed (not kept, dated before today, as V_MissedAppointments has it), all
+-- and the confirmed ones (CONFIRMED = 'Y'), with the clinic's name.
+CREATE VIEW V_KEPT_VS_MISSED_APPOINTMENT AS
+SELECT 'SELECT a.AGENCYID AS AgencyId, a.SERVICESITEID AS ClinicId, s.SERVICESITENAME AS ServiceSiteName,
+ a.APPOINTMENTDATE AS AppointmentDate, a.APPOINTMENTTYPEID AS AppointmentTypeId, t.DESCRIPTION AS AppointmentDescription,
+ SUM(CASE WHEN a.APPOINTMENTKEPT = ''Y'' THEN 1 ELSE 0 END) AS AppointmentKept,
+ SUM(CASE WHEN ISNULL(a.APPOINTMENTKEPT, ''N'') <> ''Y'' AND a.APPOINTMENTDATE < CAST(GETDATE() AS date) THEN 1 ELSE 0 END) AS AppointmentMissed,
+ SUM(CASE WHEN a.CONFIRMED = ''Y'' AND a.APPOINTMENTKEPT = ''Y'' THEN 1 ELSE 0 END) AS ConfirmedAppointmentKept,
+ SUM(CASE WHEN a.CONFIRMED = ''Y'' AND ISNULL(a.APPOINTMENTKEPT, ''N'') <> ''Y'' AND a.APPOINTMENTDATE < CAST(GETDATE() AS date) THEN 1 ELSE 0 END) AS ConfirmedAppointmentMissed
+FROM APPOINTMENT a
+JOIN SERVICESITE s ON s.AGENCYID = a.AGENCYID AND s.SERVICESITEID = a.SERVICESITEID
+LEFT JOIN APPOINTMENTTYPE t ON t.APPOINTMENTTYPEID = a.APPOINTMENTTYPEID
+WHERE a.AGENCYID = ''{AGENCYID}'' AND a.SERVICESITEID = ''{SERVICESITEID}''
+  AND a.APPOINTMENTDATE >= ''{STARTDATE}'' AND a.APPOINTMENTDATE <= ''{ENDDATE}''
+GROUP BY a.AGENCYID, a.SERVICESITEID, s.SERVICESITENAME, a.APPOINTMENTDATE, a.APPOINTMENTTYPEID, t.DESCRIPTION
+ORDER BY a.APPOINTMENTDATE, t.DESCRIPTION' AS SQLTEXT;
 
 -- V_NOSHOW_APPOINTMENTS (a view in the product; a table here): WIC/Calendar/Mapping/NoShowAppointmentListItemMapping.designer.vb
 CREATE TABLE V_NOSHOW_APPOINTMENTS (
@@ -7098,18 +7104,6 @@ CREATE TABLE V_CLIENTSUMMARYBYSERVICETYPE (
     CheckPickupCount varchar(255) NULL
 );
 
--- V_DelayedBloodWorkListItems (a view in the product; a table here): Mapping/BloodWorkListItemMapping.vb
-CREATE TABLE V_DelayedBloodWorkListItems (
-    ServiceSiteName varchar(50) NULL,
-    StateWicId varchar(8) NULL,
-    ParticipantName varchar(49) NULL,
-    AgencyId varchar(3) NULL,
-    ServiceSiteId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ResultDate datetime NULL,
-    PossibleTerminationDate datetime NULL
-);
-
 -- V_DICONTACT_ITEMS (a view in the product; a table here): Mapping/DietIntakeContactItemMapping.vb
 CREATE TABLE V_DICONTACT_ITEMS (
     CONTACTDATE datetime NULL,
@@ -11491,6 +11485,60 @@ CREATE TABLE CHILD (
     CURRENTLYBREASTFEDBEYONDONEYEAR varchar(1) NULL,
     PRIMARY KEY (STATEWICID)
 );
+
+-- ======== Participant List reports (P8: 062 frmGenerateReports, frmStateOfficeReportList)
+-- V_DelayedBloodWorkListItems: 055 Mapping/BloodWorkListItemMapping.vb (ParticipantManager.GetDelayedBloodWorkListItems,
+-- by agency and clinics, ordered by clinic name and LastName; the Delayed Blood Work report). In the product a view: each
+-- certified, not terminated member whose latest blood work result was recorded as delayed (DELAYEDBLOODWORK = 'Y'), with
+-- the date the certification may be ended for it: the certification's start plus the state's days certified with blood
+-- work delayed (CERTLIMITWITHDELAYEDBLOODWORK, as the nightly batch's check counts them).
+CREATE VIEW V_DelayedBloodWorkListItems AS
+SELECT s.SERVICESITENAME AS ServiceSiteName, m.STATEWICID AS StateWicId,
+       RTRIM(IFNULL(m.LASTNAME, '')) || ', ' || IFNULL(m.FIRSTNAME, '') AS ParticipantName, m.LASTNAME AS LastName,
+       m.AGENCYID AS AgencyId, m.SERVICESITEID AS ServiceSiteId, a.NAME AS AgencyName, b.RESULTDATE AS ResultDate,
+       DATEADD(day, (SELECT CAST(r.VALUE AS int) FROM STATEBUSINESSRULES r WHERE r.CATEGORYID = 'CERTLIMITWITHDELAYEDBLOODWORK'),
+               m.CERTSTARTDATE) AS PossibleTerminationDate
+FROM MEMBER m
+JOIN BLOODWORK b ON b.STATEWICID = m.STATEWICID
+     AND NOT EXISTS (SELECT 1 FROM BLOODWORK x WHERE x.STATEWICID = b.STATEWICID AND x.RESULTDATE > b.RESULTDATE)
+JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+JOIN SERVICESITE s ON s.AGENCYID = m.AGENCYID AND s.SERVICESITEID = m.SERVICESITEID
+WHERE b.DELAYEDBLOODWORK = 'Y' AND IFNULL(m.TERMINATED, 'N') <> 'Y' AND m.VALIDCERTIFICATION = 'Y';
+
+-- V_AVERAGEPARTICIPANTS_PERFORMULATYPE: the query text of the Average Participants per Formula Type report (050
+-- FoodInstrumentsManager.GetAverageParticipantsPerFormulaType reads its SQLTEXT, fills {AGENCYID}, {CLINICID}, the range
+-- {STARTDATE}-{ENDDATE}, the twelve {..MONTH}/{..YEAR} pairs and '{numberOfMonths}', and for the state or an agency takes
+-- out the filters and clinic/agency columns by their exact text; 062 AverageParticipantsPerFormulaItem reads the columns).
+-- The text: for each infant formula (FOODITEM of the base category '3') on the benefits issued in the range, the
+-- participants issued it in each month and their average a month.
+CREATE VIEW V_AVERAGEPARTICIPANTS_PERFORMULATYPE AS
+SELECT 'SELECT P.AGENCYID, P.AGENCYNAME, P.ClinicID, P.ClinicName, P.FORMULA,
+ SUM(CASE WHEN P.M = {FIRSTMONTH} AND P.Y = {FIRSTYEAR} THEN 1 ELSE 0 END) AS FIRSTMONTH,
+ SUM(CASE WHEN P.M = {SECONDMONTH} AND P.Y = {SECONDYEAR} THEN 1 ELSE 0 END) AS SECONDMONTH,
+ SUM(CASE WHEN P.M = {THIRDMONTH} AND P.Y = {THIRDYEAR} THEN 1 ELSE 0 END) AS THIRDMONTH,
+ SUM(CASE WHEN P.M = {FOURTHMONTH} AND P.Y = {FOURTHYEAR} THEN 1 ELSE 0 END) AS FOURTHMONTH,
+ SUM(CASE WHEN P.M = {FIFTHMONTH} AND P.Y = {FIFTHYEAR} THEN 1 ELSE 0 END) AS FIFTHMONTH,
+ SUM(CASE WHEN P.M = {SIXTHMONTH} AND P.Y = {SIXTHYEAR} THEN 1 ELSE 0 END) AS SIXTHMONTH,
+ SUM(CASE WHEN P.M = {SEVENTHMONTH} AND P.Y = {SEVENTHYEAR} THEN 1 ELSE 0 END) AS SEVENTHMONTH,
+ SUM(CASE WHEN P.M = {EIGHTHMONTH} AND P.Y = {EIGHTHYEAR} THEN 1 ELSE 0 END) AS EIGHTMONTH,
+ SUM(CASE WHEN P.M = {NINETHMONTH} AND P.Y = {NINETHYEAR} THEN 1 ELSE 0 END) AS NINETHMONTH,
+ SUM(CASE WHEN P.M = {TENTHMONTH} AND P.Y = {TENTHYEAR} THEN 1 ELSE 0 END) AS TENTHMONTH,
+ SUM(CASE WHEN P.M = {ELEVENTHMONTH} AND P.Y = {ELEVENTHYEAR} THEN 1 ELSE 0 END) AS ELEVENTHMONTH,
+ SUM(CASE WHEN P.M = {TWELVETHMONTH} AND P.Y = {TWELVETHYEAR} THEN 1 ELSE 0 END) AS TWELVEMONTH,
+ COUNT(*) / ''{numberOfMonths}'' AS AVERAGEPARTICIPANTS
+FROM (SELECT DISTINCT A.AGENCYID AS  AGENCYID, A.NAME As AGENCYNAME, SS.SERVICESITEID AS ClinicID, SS.SERVICESITENAME As ClinicName,
+ FI.DESCRIPTION AS FORMULA, FIS.STATEWICID AS STATEWICID, MONTH(FIS.ISSUEDDATE) AS M, YEAR(FIS.ISSUEDDATE) AS Y
+ FROM FOODINSTRUMENTSET FIS
+ JOIN FOODINSTRUMENT F ON F.FOODINSTRUMENTSETID = FIS.FOODINSTRUMENTSETID
+ JOIN FOODINSTRUMENTITEM FII ON FII.FOODINSTRUMENTID = F.FOODINSTRUMENTID
+ JOIN FOODITEM FI ON FI.FOODITEMID = FII.FOODITEMID AND FI.BASEFOODCATEGORYID = ''3''
+ JOIN AGENCY A ON A.AGENCYID = FIS.AGENCYID
+ JOIN SERVICESITE SS ON SS.AGENCYID = FIS.AGENCYID AND SS.SERVICESITEID = FIS.SERVICESITEID
+ WHERE FIS.ISSUEDDATE >= ''{STARTDATE}'' AND FIS.ISSUEDDATE < DATEADD(day, 1, ''{ENDDATE}'')
+ AND	FIS.AGENCYID=''{AGENCYID}''
+ AND 	FIS.SERVICESITEID=''{CLINICID}'') P
+GROUP BY P.AGENCYID, P.AGENCYNAME, P.ClinicID, P.ClinicName, P.FORMULA
+ORDER BY P.AGENCYID, P.ClinicID, P.FORMULA' AS SQLTEXT;
 
 -- ======== ParticipantFolder issuing food benefits (F5: 009 frmChecksIssuance / CheckProcess)
 -- V_OUTSTANDINGSETS: 050 Mapping/FoodInstrumentSetListItemMapping.vb and FoodInstrumetSetListItemMapping.vb

@@ -444,7 +444,7 @@ Partial Public Class FoodInstrumentsManager
 
             sql = sql.Replace("{ELEVENTHMONTH}", EleventhMonth)
             sql = sql.Replace("{ELEVENTHYEAR}", EleventhYear)
-            sql = sql.Replace("TWELVETHMONTH}", TwelvenMonth)
+            sql = sql.Replace("{TWELVETHMONTH}", TwelvenMonth)
             sql = sql.Replace("{TWELVETHYEAR}", TwelvenYear)
             ' The token is replaced together with its quotes, so it becomes an unquoted literal
             ' with a decimal part. 12 months gives 12.0, which SQL Server reads as a decimal

@@ -1,0 +1,71 @@
+''' <summary>
+''' P8 report picks of the Participant List over the report queries shipped in db/: Certification Due
+''' (GetCertificationDue), Delayed Blood Work (V_DelayedBloodWorkListItems), Kept vs. Missed Appointments and Average
+''' Participants per Formula Type (the query texts of their views), Participant High Risk (uspGetHighRiskParticipants).
+''' </summary>
+Public Class ParticipantReportJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub CertificationDueListsTheMemberDueInTheRange()
+        AddHousehold("10000051")
+        AddMember("20000051", "10000051", "Ida", Today.AddYears(-3), "C", 51, Today.AddDays(5))
+        AddMember("20000052", "10000051", "Jo", Today.AddYears(-30), "P", 52, Today.AddDays(60))
+        Dim ds As New WIC.Participant.dsCertificationDue
+        WIC.ServiceAgents.Instance.SystemServicesAgent.GetSprocDataSet(ds, "dbo.GetCertificationDue", {
+            New String() {"@startDate", CStr(SqlDbType.Date), "", Today.ToString("yyyy-MM-dd")},
+            New String() {"@expireDate", CStr(SqlDbType.Date), "", Today.AddDays(31).ToString("yyyy-MM-dd")},
+            New String() {"@granteeId", CStr(SqlDbType.Int), "", "0"},
+            New String() {"@agencyId", CStr(SqlDbType.VarChar), "3", "010"},
+            New String() {"@clinicIdList", CStr(SqlDbType.VarChar), "8000", "011"}})
+        Assert.Equal({"20000051"}, ds.Member.Select(Function(r) r.StateWicId).Where(Function(id) id.StartsWith("2000005")))
+    End Sub
+
+    <Fact>
+    Public Sub DelayedBloodWorkListsTheMemberWhoseLatestResultIsDelayed()
+        AddHousehold("10000053")
+        AddMember("20000053", "10000053", "Kim", Today.AddYears(-1), "I", 53, Today.AddMonths(6))
+        Exec("INSERT INTO BLOODWORK (STATEWICID, RESULTDATE, DELAYEDBLOODWORK) VALUES ('20000053', '{0:yyyy-MM-dd}', 'Y')", Today.AddDays(-3))
+        Dim items = New WIC.Participant.ParticipantManager().GetDelayedBloodWorkListItems("010", {"011"})
+        Assert.Equal({"20000053"}, items.Cast(Of WIC.Participant.BloodWorkListItem)().Select(Function(i) i.StateWicId))
+    End Sub
+
+    <Fact>
+    Public Sub AverageParticipantsPerFormulaTypeCountsEachMonthOfATwelveMonthRange()
+        Dim first As New Date(Today.Year, Today.Month, 1)
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE) VALUES (55, '20000055', '010', '011', '{0:yyyy-MM-dd}')", first.AddMonths(-11))
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID) VALUES (55, 55)")
+        Exec("INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, FOODITEMID) VALUES (55, 203, 103)")
+        Dim m = Enumerable.Range(0, 12).Select(Function(i) first.AddMonths(i - 11)).ToArray()
+        Dim ds = New WIC.FoodInstruments.FoodInstrumentsManager().GetAverageParticipantsPerFormulaType(
+            m(0).Month, m(0).Year, m(1).Month, m(1).Year, m(2).Month, m(2).Year, m(3).Month, m(3).Year, m(4).Month, m(4).Year,
+            m(5).Month, m(5).Year, m(6).Month, m(6).Year, m(7).Month, m(7).Year, m(8).Month, m(8).Year, m(9).Month, m(9).Year,
+            m(10).Month, m(10).Year, m(11).Month, m(11).Year, m(0), first.AddMonths(1).AddDays(-1), 12, StateOfficeReportEnum.Clinic, "011", "010")
+        Dim row = ds.Tables(0).Rows(0)
+        Assert.Equal("1:0", CStr(row("FIRSTMONTH")) & ":" & CStr(row("TWELVEMONTH")))
+    End Sub
+
+    <Fact>
+    Public Sub KeptVsMissedCountsTheClinicsAppointments()
+        Exec("INSERT INTO APPOINTMENT (APPOINTMENTID, AGENCYID, SERVICESITEID, APPOINTMENTDATE, APPOINTMENTTIME, APPOINTMENTTYPEID, STATEWICID, APPOINTMENTKEPT) VALUES (57, '010', '011', '{0:yyyy-MM-dd}', '0900', 1, '20000057', 'Y')", Today.AddDays(-2))
+        Exec("INSERT INTO APPOINTMENT (APPOINTMENTID, AGENCYID, SERVICESITEID, APPOINTMENTDATE, APPOINTMENTTIME, APPOINTMENTTYPEID, STATEWICID, APPOINTMENTKEPT) VALUES (58, '010', '011', '{0:yyyy-MM-dd}', '0930', 1, '20000058', 'N')", Today.AddDays(-2))
+        Dim items = New WIC.Calendar.CalendarManager().GetKeptVsMissedAppointmentList(Today, Today.AddDays(-7), "011", "010").Cast(Of WIC.Calendar.KeptVsMissedAppointmentsListItem)()
+        Assert.Equal({"1:1"}, items.Select(Function(i) i.AppointmentKept & ":" & i.AppointmentMissed))
+    End Sub
+
+    <Fact>
+    Public Sub HighRiskListsTheNewHighRiskParticipantWithHerNextAppointment()
+        AddHousehold("10000059")
+        AddMember("20000059", "10000059", "Lu", Today.AddYears(-30), "P", 59, Today.AddMonths(6))
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, HIGHRISK, AGENCYID, SERVICESITEID) VALUES (59, '20000059', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', 'Y', '010', '011')", Today, Today.AddMonths(6))
+        Exec("INSERT INTO APPOINTMENT (APPOINTMENTID, AGENCYID, SERVICESITEID, APPOINTMENTDATE, APPOINTMENTTIME, APPOINTMENTTYPEID, STATEWICID) VALUES (59, '010', '011', '{0:yyyy-MM-dd}', '0900', 1, '20000059')", Today.AddDays(3))
+        Dim items = New WIC.Participant.ParticipantManager().GetHighRiskParticipants("010", "011", Today.Month, Today.Year, StateOfficeReportEnum.Clinic).Cast(Of WIC.Participant.ParticipantHighRiskListItem)()
+        Assert.Equal({"20000059:Y"}, items.Select(Function(i) i.StateWicID & ":" & i.WithAppointment))
+    End Sub
+
+End Class
