@@ -416,6 +416,8 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             If mCasing = CharacterCasing.Upper OrElse mEditAs = EditAsType.Uppercase Then e.KeyChar = Char.ToUpper(e.KeyChar)
             If mCasing = CharacterCasing.Lower Then e.KeyChar = Char.ToLower(e.KeyChar)
+            ' A key typed with the caret past the input (a click in the empty part of the box) goes after the input.
+            If Not String.IsNullOrEmpty(Mask) AndAlso SelectionLength = 0 AndAlso Not Char.IsControl(e.KeyChar) Then SelectionStart = Math.Min(SelectionStart, MaskedTextProvider.LastAssignedPosition + 1)
             MyBase.OnKeyPress(e)
             If e.Handled OrElse Not String.IsNullOrEmpty(Mask) OrElse mKind <> MaskKind.Numeric OrElse Char.IsControl(e.KeyChar) Then Return
             ' Free numeric entry: digits, one decimal point where the mask has decimals, a leading minus.
