@@ -7191,21 +7191,16 @@ CREATE TABLE V_GETRISKFACTORLISTITEMS (
     CERTIFICATIONID int NULL
 );
 
--- V_HouseholdAddressLabels (a view in the product; a table here): Mapping/HouseholdAddressLabelMapping.vb
-CREATE TABLE V_HouseholdAddressLabels (
-    STATEWICID varchar(8) NULL,
-    HOUSEHOLDID varchar(255) NULL,
-    MailAddress varchar(50) NULL,
-    MailState varchar(2) NULL,
-    MailZip varchar(9) NULL,
-    MailCity varchar(30) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    WicStatus varchar(1) NULL,
-    ServiceSiteId varchar(3) NULL,
-    Telephone varchar(10) NULL
-);
+-- V_HouseholdAddressLabels: Mapping/HouseholdAddressLabelMapping.vb (055 ParticipantManager.GetHouseholdAddressLabels:
+-- System Outputs > Labels, by clinic and WIC category). A view: each member with her household's mailing address and
+-- first telephone, addressed to the household's authorized representative.
+CREATE VIEW V_HouseholdAddressLabels AS
+SELECT m.STATEWICID, m.HOUSEHOLDID, h.MAILADDRESS AS MailAddress, h.MAILSTATE AS MailState, h.MAILZIP AS MailZip,
+       h.MAILCITY AS MailCity, h.AUTHREPFIRSTNAME AS FirstName, h.AUTHREPLASTNAME AS LastName,
+       h.AUTHREPMIDDLEINITIAL AS MiddleInitial, m.WICSTATUS AS WicStatus, m.SERVICESITEID AS ServiceSiteId,
+       h.TELEPHONE1 AS Telephone
+FROM MEMBER m
+JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID;
 
 -- V_HOUSEHOLDMEMBERS: Mapping/HouseHoldMemberItemMapping.vb (055 ParticipantManager.GetOtherHouseHoldMembers: the
 -- guided scripts' Work with Another Household Member after certifying, frmSelectOtherMember, the income screening's
