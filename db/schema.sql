@@ -7468,31 +7468,32 @@ CREATE TABLE V_PendingCertifications (
     TelephoneNo varchar(13) NULL
 );
 
--- V_PENDING_TERMINATION_NOTICES (a view in the product; a table here): Mapping/PendingTerminationNoticeListItemMapping.vb
-CREATE TABLE V_PENDING_TERMINATION_NOTICES (
-    STATEWICID varchar(8) NULL,
-    NOTICEPERIODSTARTDATE datetime NULL,
-    PendingTerminationDate datetime NULL,
-    PendingTerminationReason varchar(135) NULL,
-    ServiceSiteId varchar(3) NULL,
-    CertificationId int NULL,
-    PendingCertificationID int NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    AgencyAddress varchar(50) NULL,
-    AgencyZip varchar(9) NULL,
-    AgencyTelephone varchar(30) NULL,
-    AgencyCity varchar(30) NULL,
-    AgencyState varchar(30) NULL,
-    HOUSEHOLDID varchar(8) NULL,
-    HouseholdAddress varchar(50) NULL,
-    HouseholdState varchar(2) NULL,
-    HouseholdZip varchar(9) NULL,
-    HouseholdCity varchar(30) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL
-);
+-- V_PENDING_TERMINATION_NOTICES: Mapping/PendingTerminationNoticeListItemMapping.vb (055 ParticipantManager
+-- GetPendingTerminationNoticeListItems: Generate Documents > Official Notifications, by clinic and date). A view: each
+-- participant still on the programme whose current certification is to end, on its end date ('Recertification Due'),
+-- or earlier on the day she is no longer in her WIC category ('Categorically Ineligible'); the member, the household's
+-- mailing address and the agency.
+CREATE VIEW V_PENDING_TERMINATION_NOTICES AS
+SELECT m.STATEWICID AS STATEWICID, p.PendingDate AS NOTICEPERIODSTARTDATE, p.PendingDate AS PendingTerminationDate,
+       p.Reason AS PendingTerminationReason, m.SERVICESITEID AS ServiceSiteId, c.CERTIFICATIONID AS CertificationId,
+       m.PENDINGCERTIFICATIONID AS PendingCertificationID, m.AGENCYID AS AgencyId, a.NAME AS AgencyName,
+       a.ADDRESS AS AgencyAddress, a.ZIPCODE AS AgencyZip, a.TELEPHONE AS AgencyTelephone, a.CITY AS AgencyCity,
+       a.STATECD AS AgencyState, m.HOUSEHOLDID AS HOUSEHOLDID, h.MAILADDRESS AS HouseholdAddress,
+       h.MAILSTATE AS HouseholdState, h.MAILZIP AS HouseholdZip, h.MAILCITY AS HouseholdCity,
+       m.FIRSTNAME AS FirstName, m.LASTNAME AS LastName, m.MIDDLEINITIAL AS MiddleInitial
+FROM MEMBER m
+JOIN CERTCONTACT c ON c.CERTIFICATIONID = m.CERTIFICATIONID
+JOIN (SELECT m2.STATEWICID AS Id, 'Categorically Ineligible' AS Reason, m2.CATEGORICALINELIGIBILITYDATE AS PendingDate
+      FROM MEMBER m2 JOIN CERTCONTACT c2 ON c2.CERTIFICATIONID = m2.CERTIFICATIONID
+      WHERE m2.CATEGORICALINELIGIBILITYDATE IS NOT NULL AND m2.CATEGORICALINELIGIBILITYDATE < c2.CERTENDDATE
+      UNION ALL
+      SELECT m3.STATEWICID, 'Recertification Due', c3.CERTENDDATE
+      FROM MEMBER m3 JOIN CERTCONTACT c3 ON c3.CERTIFICATIONID = m3.CERTIFICATIONID
+      WHERE c3.CERTENDDATE IS NOT NULL AND (m3.CATEGORICALINELIGIBILITYDATE IS NULL OR m3.CATEGORICALINELIGIBILITYDATE >= c3.CERTENDDATE)) p
+  ON p.Id = m.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+WHERE (m.TERMINATED IS NULL OR m.TERMINATED <> 'Y') AND c.CERTTERMDATE IS NULL AND c.CERTINELIGIBLEDATE IS NULL;
 
 -- V_MEMBER_TERMINATION_NOTICES: the termination notice of a member's certification (055 ParticipantManager, the
 -- official notification of F11 searches it with PendingTerminationNoticeListItemMapping's columns): the
@@ -7512,35 +7513,29 @@ LEFT JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
 LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'TERMREASON' AND d.EXTERNALID = c.CERTTERMREASON
 WHERE c.CERTTERMDATE IS NOT NULL;
 
--- V_QUEUEDINELIGIBILITYNOTICE (a view in the product; a table here): Mapping/Mappings.2.vb
-CREATE TABLE V_QUEUEDINELIGIBILITYNOTICE (
-    ADDRESS varchar(50) NULL,
-    AGENCYCITY varchar(30) NULL,
-    AGENCYSTATE varchar(30) NULL,
-    AGENCYNAME varchar(50) NULL,
-    AGENCYTELEPHONE varchar(20) NULL,
-    AGENCYZIPCODE varchar(9) NULL,
-    FAIRHEARINGOFFICERNAME varchar(50) NULL,
-    FIRSTNAME varchar(25) NULL,
-    GENDER varchar(1) NULL,
-    HOUSEHOLDSIZE int NULL,
-    YEARLYAMOUNT decimal(18,2) NULL,
-    CERTINELIGIBLEDATE datetime NULL,
-    CERTINELIGIBLERESON varchar(135) NULL,
-    LASTNAME varchar(20) NULL,
-    MAILADDRESS varchar(50) NULL,
-    MAILCITY varchar(30) NULL,
-    MAILSTATE varchar(2) NULL,
-    MAILZIP varchar(10) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    PROOFOFINCOME varchar(3) NULL,
-    RACEETHNICITY varchar(200) NULL,
-    STATEWICID varchar(8) NULL,
-    TELEPHONE varchar(12) NULL,
-    SERVICESITEID varchar(3) NULL,
-    QUEUEDINELIGIBILITYDATE datetime NULL,
-    QUEUEDINELIGIBILITYNOTICE varchar(1) NULL
-);
+-- V_QUEUEDINELIGIBILITYNOTICE: Mapping/Mappings.2.vb (055 ParticipantManager.GetIneligibilityNoticeListItems: Generate
+-- Documents > Queued Ineligibility Notices, by clinic and the date the notice was queued). A view: each member whose
+-- ineligibility notice is queued, with her latest certification found ineligible (date and reason, dictionary
+-- RSNINELIG), the household's mailing address, telephone and size, her latest income screening's yearly amount and the
+-- agency with its fair-hearing officer.
+CREATE VIEW V_QUEUEDINELIGIBILITYNOTICE AS
+SELECT a.ADDRESS AS ADDRESS, a.CITY AS AGENCYCITY, a.STATECD AS AGENCYSTATE, a.NAME AS AGENCYNAME,
+       a.TELEPHONE AS AGENCYTELEPHONE, a.ZIPCODE AS AGENCYZIPCODE, a.FAIRHEARINGOFFICERNAME AS FAIRHEARINGOFFICERNAME,
+       m.FIRSTNAME AS FIRSTNAME, m.GENDER AS GENDER, h.HOUSEHOLDSIZE AS HOUSEHOLDSIZE, ic.ANNUALAMOUNT AS YEARLYAMOUNT,
+       c.CERTINELIGIBLEDATE AS CERTINELIGIBLEDATE, d.DESCRIPTION AS CERTINELIGIBLERESON, m.LASTNAME AS LASTNAME,
+       h.MAILADDRESS AS MAILADDRESS, h.MAILCITY AS MAILCITY, h.MAILSTATE AS MAILSTATE, h.MAILZIP AS MAILZIP,
+       m.MIDDLEINITIAL AS MIDDLEINITIAL, CAST(NULL AS varchar(3)) AS PROOFOFINCOME, m.RACEETHNICITY AS RACEETHNICITY,
+       m.STATEWICID AS STATEWICID, h.TELEPHONE1 AS TELEPHONE, m.SERVICESITEID AS SERVICESITEID,
+       m.QUEUEDINELIGIBILITYDATE AS QUEUEDINELIGIBILITYDATE, m.QUEUEDINELIGIBILITYNOTICE AS QUEUEDINELIGIBILITYNOTICE
+FROM MEMBER m
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+LEFT JOIN CERTCONTACT c ON c.CERTIFICATIONID = (SELECT MAX(c2.CERTIFICATIONID) FROM CERTCONTACT c2
+                                               WHERE c2.STATEWICID = m.STATEWICID AND c2.CERTINELIGIBLEDATE IS NOT NULL)
+LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'RSNINELIG' AND d.EXTERNALID = c.CERTINELIGIBLEREASON
+LEFT JOIN INCOMECONTACT ic ON ic.STATEWICID = m.STATEWICID
+      AND ic.SCREENDATE = (SELECT MAX(i2.SCREENDATE) FROM INCOMECONTACT i2 WHERE i2.STATEWICID = m.STATEWICID)
+WHERE m.QUEUEDINELIGIBILITYNOTICE = 'Y';
 
 -- V_REFERRALS (a view in the product; a table here): Mapping/WicReferralListItemMapping.vb
 CREATE TABLE V_REFERRALS (
