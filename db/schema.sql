@@ -4758,22 +4758,24 @@ CREATE TABLE V_DIRECTSHIPMENT_ORDER_NOTIFICATIONS (
     PrintReceipt varchar(1) NULL
 );
 
--- v_DirectShippedItems (a view in the product; a table here): Mapping/BaseMappings.vb
-CREATE TABLE v_DirectShippedItems (
-    FOODINSTRUMENTID int NULL,
-    STATEWICID varchar(8) NULL,
-    HOUSEHOLDID varchar(8) NULL,
-    LASTNAME varchar(25) NULL,
-    FIRSTNAME varchar(20) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    SERIALNO varchar(8) NULL,
-    FirstUseDate datetime NULL,
-    PAIDAMT decimal(18,2) NULL,
-    PAIDDATE datetime NULL,
-    ISSUEDDATE datetime NULL,
-    ITEMQUANTITY int NULL,
-    DESCRIPTION varchar(60) NULL
-);
+-- v_DirectShippedItems: Mapping/BaseMappings.vb DirectShippedItemMapping (050 FoodInstrumentsManager
+-- SearchDirectShippedItems: the Participant List's Manage Direct Shipment, 009 frmDirectShipmentItemRedemption). A view:
+-- each item of a food instrument issued for direct shipment (DELIVERYSYSTEMTYPE 'S'), with its participant, her
+-- household, the set's issue and first-use dates, what was paid for it and when, and the issuing agency and site.
+CREATE VIEW v_DirectShippedItems AS
+SELECT fi.FOODINSTRUMENTID AS FOODINSTRUMENTID, s.STATEWICID AS STATEWICID, m.HOUSEHOLDID AS HOUSEHOLDID,
+       m.LASTNAME AS LASTNAME, m.FIRSTNAME AS FIRSTNAME, m.MIDDLEINITIAL AS MIDDLEINITIAL, fi.SERIALNO AS SERIALNO,
+       s.FIRSTUSEDATE AS FirstUseDate, fi.PAIDAMT AS PAIDAMT, fi.PAIDDATE AS PAIDDATE, s.ISSUEDDATE AS ISSUEDDATE,
+       i.ITEMQUANTITY AS ITEMQUANTITY, d.DESCRIPTION AS DESCRIPTION, i.DISTRIBUTIONITEMID AS DistributionItemID,
+       s.AGENCYID AS AgencyId, a.NAME AS AgencyName, s.SERVICESITEID AS ServiceSiteId, fi.SERIALNO AS SerialNo,
+       fi.VOIDREASON AS VoidCode
+FROM FOODINSTRUMENT fi
+JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = fi.FOODINSTRUMENTSETID
+JOIN FOODINSTRUMENTITEM i ON i.FOODINSTRUMENTID = fi.FOODINSTRUMENTID
+LEFT JOIN FOODDISTRIBUTIONITEM d ON d.DISTRIBUTIONITEMID = i.DISTRIBUTIONITEMID
+LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID
+LEFT JOIN AGENCY a ON a.AGENCYID = s.AGENCYID
+WHERE fi.DELIVERYSYSTEMTYPE = 'S';
 
 -- V_EBTFoodInstruments (a view in the product; a table here): Mapping/EBTFoodSetMapping.vb
 CREATE TABLE V_EBTFoodInstruments (

@@ -1,0 +1,53 @@
+''' <summary>
+''' P11 Service-site redemptions (009 EBTIssuance.SaveRedeemedItems logs what the site hands out against an EBT
+''' issuance; frmEBTViewServiceSiteRedemptions lists a site's by date: FoodInstrumentServiceAgent
+''' Save/GetServiceSiteRedemptions).
+''' </summary>
+Public Class ServiceSiteRedemptionJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub AnItemHandedOutAtTheSiteIsListedForThatSiteWithItsRecipientAndSet()
+        AddHousehold("10000051")
+        AddMember("20000051", "10000051", "Ida", Today.AddMonths(-3), "I")
+        Exec("INSERT INTO EBTISSUANCECROSSREF (EBTISSUANCENBR, FOODINSTRUMENTSETID) VALUES (9051, 51)")
+        Dim agent = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent()
+
+        agent.SaveServiceSiteRedemption(9051, 103, 203, "010", "011", 2D, 0D, "clinic1", "20000051", 6S, "Service Site Redemption")
+
+        Dim listed = agent.GetServiceSiteRedemptions("", 0, "", "010", "011", Today, Today).Cast(Of WIC.FoodInstruments.ServiceSiteRedemptionItem)().ToList()
+        Assert.Equal({"20000051 Ida set 51: 2 Infant formula, powder"}, listed.Select(Function(r) r.StateWicId & " " & r.RecipientFirstName & " set " & r.FoodInstrumentSetId & ": " & r.Quantity.ToString("0") & " " & r.FoodItemDescription))
+        Assert.Empty(agent.GetServiceSiteRedemptions("", 0, "", "010", "012", Today, Today))
+    End Sub
+End Class
+
+''' <summary>
+''' P11 Direct shipment (009 frmDirectShipmentItemRedemption's search: FoodInstrumentServiceAgent.SearchDirectShippedItems):
+''' the items of food instruments issued for direct shipment, found by participant, with their description.
+''' </summary>
+Public Class DirectShipmentJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub AParticipantsDirectShippedFormulaIsFoundAndAnItemHandedOverIsNot()
+        AddHousehold("10000061")
+        AddMember("20000061", "10000061", "Ivy", Today.AddMonths(-2), "I")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, FIRSTUSEDATE, LASTUSEDATE) VALUES (61, '20000061', '010', '011', 'I', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}')", Today, Today.AddDays(30))
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, DELIVERYSYSTEMTYPE) VALUES (611, 61, '60000611', 'S'), (612, 61, '60000612', 'C')")
+        Exec("INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY, FOODITEMID) VALUES (611, 203, 8, 103), (612, 201, 2, 101)")
+
+        Dim found = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent().SearchDirectShippedItems("20000061", "", "", Nothing, Nothing, Nothing, Nothing, 0, False, True).Cast(Of WIC.FoodInstruments.DirectShippedItem)().ToList()
+
+        Assert.Equal({"60000611 Ivy 8 Infant formula, 12 oz can"}, found.Select(Function(f) f.BenefitNumber & " " & f.FirstName & " " & f.Quantity & " " & f.Description))
+    End Sub
+End Class
