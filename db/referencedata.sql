@@ -882,6 +882,9 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 -- The statuses of an EBT card that the processor's card history gives (055 EBTCardHistory, 062 frmEBTCardHistory).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTCardStatus', '01', 'Activated', 1, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTCardStatus', '02', 'Replaced', 2, 'Y', 'Y', 'N');
+-- The processor's transactions that its benefit history lists (052 QUALATIATransactionType, 062 frmEBTTransactionHistory).
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('JPMTRANSACTIONTYPE', '1000', 'Account Setup', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('JPMTRANSACTIONTYPE', '3500', 'Reset Bad PIN Count', 2, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('GENDER', 'M', 'Male', 2, 'Y', 'Y', 'N');
 -- The health information of a certification (F2: 062 ctlHealthInformation): the amount of breastfeeding ('4' none, as
 -- the risk factors read it), why breastfeeding stopped, smoking in the home and daily TV/video viewing.
@@ -1198,6 +1201,8 @@ INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('AcctInquirySOAPAction', 'Ac
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('AcctReqSOAPAction', 'AccountSetup');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('CardHistSOAPAction', 'CardHistory');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('ResetPinSOAPAction', 'ResetBadPinCount');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('BenefitHistorySOAPAction', 'BenefitHistory');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('RedemptionHistorySOAPAction', 'RedemptionHistory');
 
 -- REFERENCEDICTIONARY EVENTTYPE: the types of a vendor's events and follow-up activities, one numbering (059
 -- EventsTypeEnum, FollowupActivitiesTypeEnum; 036 frmEvents and frmFollowupActivities offer them, the Event Log shows

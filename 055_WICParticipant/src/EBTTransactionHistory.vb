@@ -223,7 +223,7 @@ Public Class EBTTransactionHistory
                 HistoryDataset.TransactionHistory.Rows.Add(New Object() _
                 {.Item(index).LOG_TRAN_CODE, _
                  CDate(.Item(index).LOG_DATE.Insert(4, "/").Insert(7, "/")).ToString("MM/dd/yyyy"), _
-                 CDate("1/1/0001 " & .Item(index).LOG_TIME.Insert(2, ":").Insert(5, ":").Insert(7, ".")).ToLongTimeString(), _
+                 CDate("1/1/0001 " & .Item(index).LOG_TIME.Insert(2, ":").Insert(5, ":").Insert(8, ".")).ToLongTimeString(), _
                  .Item(index).RESPONSE_CODE, _
                  .Item(index).ISSUANCE_NUMBER, _
                  .Item(index).APPLIED_CAT, _

@@ -6,8 +6,11 @@
 ' with return code DT75 (no account, as EBTHouseholdAccount.HasQUALATIAAccount reads it) for a household it does not
 ' hold; a set-up with the account as kept; a PIN reset or a bad PIN count reset of a card it does not hold with DT74;
 ' a card history (3100) with the cards given (created 0003, replacing an earlier 0503; the latest active, status 01,
-' the earlier 02). For any other message (benefits, benefit and redemption histories, balances) it is not available:
-' HTTP 503 without an answer, which 052 QUALATIATransaction takes as no answer from the processor.
+' the earlier 02). It logs each account set-up and bad PIN count reset of a household (its transaction code, date, time
+' and return code) and answers a benefit history (3300) with the household's logged transactions between the dates
+' asked for, a redemption history (3400) with the redemptions it has seen (none: no store redeems through it). For any
+' other message (benefits, balances) it is not available: HTTP 503 without an answer, which 052 QUALATIATransaction
+' takes as no answer from the processor.
 
 
 Namespace Global.WicServicesStandIn
@@ -36,7 +39,10 @@ Namespace Global.WicServicesStandIn
                     Case "CARD_HISTORY_REQUEST" : request = CardHistory(request)
                     Case "RESET_BAD_PIN_CNT_REQUEST"
                         request = ReplyOf(request, "RESET_BAD_PIN_CNT_REPLY")
-                        Field(request, "RETURN_CODE").InnerText = If(HoldsCard(Field(request, "CARD_NUMBER").InnerText.Trim()), "0000", "DT74")
+                        Dim household As String = HouseholdOf(Field(request, "CARD_NUMBER").InnerText.Trim())
+                        Field(request, "RETURN_CODE").InnerText = If(household Is Nothing, "DT74", "0000")
+                        If household IsNot Nothing Then Log(household, request)
+                    Case "WIC_BEN_HIST_REQUEST", "REDEMPTION_HISTORY_REQUEST" : request = History(request)
                     Case Else : Throw New NotSupportedException("The EBT processor stand-in does not answer " & request.LocalName & ".")
                 End Select
             End SyncLock
@@ -70,6 +76,7 @@ Namespace Global.WicServicesStandIn
                 IO.File.WriteAllText(file, request.OuterXml)
             End If
             Field(request, "RETURN_CODE").InnerText = code
+            If Field(request, "TRANCODE").InnerText <> "3600" Then Log(household, request)
             Field(request, "CARD_STATUS").InnerText = If(code = "0000" AndAlso Field(request, "CARD_NUMBER").InnerText.Trim() <> "" AndAlso Field(request, "CARDHOLDER_ACCESS").InnerText <> "5", "01", "")
             Return request
         End Function
@@ -98,8 +105,36 @@ Namespace Global.WicServicesStandIn
             Return reply
         End Function
 
-        Private Shared Function HoldsCard(ByVal card As String) As Boolean
-            Return card <> "" AndAlso IO.Directory.GetFiles(Folder, "*_cards.txt").Any(Function(f) IO.File.ReadAllLines(f).Any(Function(l) l.Split("|"c)(1) = card))
+        ''' <summary>The household's logged transactions between the dates asked for (benefit history); no redemptions.</summary>
+        Private Shared Function History(ByVal request As XmlElement) As XmlElement
+            Dim reply As XmlElement = ReplyOf(request, request.LocalName.Replace("REQUEST", "REPLY"))
+            Dim file As String = IO.Path.Combine(Folder, Field(reply, "RECIPIENT_NUMBER").InnerText.Trim() & "_log.txt")
+            If reply.LocalName = "WIC_BEN_HIST_REPLY" AndAlso IO.File.Exists(file) Then
+                For Each line As String In IO.File.ReadAllLines(file)
+                    Dim logged() As String = line.Split("|"c)
+                    If logged(1) < Field(reply, "START_DATE").InnerText OrElse logged(1) > Field(reply, "END_DATE").InnerText Then Continue For
+                    Dim entry As XmlElement = CType(reply.AppendChild(reply.OwnerDocument.CreateElement("HIST_ENTRY", Schema)), XmlElement)
+                    For i As Integer = 0 To LogFields.Length - 1
+                        Field(entry, LogFields(i)).InnerText = logged(i)
+                    Next
+                Next
+            End If
+            Field(Field(reply, "ROW_INFO"), "CONTINUATION_IND").InnerText = "0"
+            Field(reply, "RETURN_CODE").InnerText = "0000"
+            Return reply
+        End Function
+
+        Private Shared ReadOnly LogFields() As String = {"LOG_TRAN_CODE", "LOG_DATE", "LOG_TIME", "RESPONSE_CODE", "ISSUANCE_NUMBER", "APPLIED_CAT", "APPLIED_SUBCAT", "APPLIED_QUANTITY"}
+
+        ''' <summary>Logs a message served for a household: its code, date, time (HHmmssff) and return code, no benefit.</summary>
+        Private Shared Sub Log(ByVal household As String, ByVal message As XmlElement)
+            IO.File.AppendAllText(IO.Path.Combine(Folder, household & "_log.txt"), String.Join("|", Field(message, "TRANCODE").InnerText, Date.Now.ToString("yyyyMMdd|HHmmssff"), Field(message, "RETURN_CODE").InnerText, "", "", "", "00000") & vbLf)
+        End Sub
+
+        ''' <summary>The household the processor gave a card to, or Nothing.</summary>
+        Private Shared Function HouseholdOf(ByVal card As String) As String
+            Dim file As String = IO.Directory.GetFiles(Folder, "*_cards.txt").FirstOrDefault(Function(f) card <> "" AndAlso IO.File.ReadAllLines(f).Any(Function(l) l.Split("|"c)(1) = card))
+            Return If(file Is Nothing, Nothing, IO.Path.GetFileName(file).Split("_"c)(0))
         End Function
 
         ''' <summary>The request's fields under the reply's name.</summary>

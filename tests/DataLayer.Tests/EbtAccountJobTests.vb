@@ -36,4 +36,28 @@ Public Class EbtAccountJobTests
         Assert.Equal("30000011", central.ExecuteScalar("SELECT EBTPRIMARYCARDHOLDERID FROM HOUSEHOLD WHERE HOUSEHOLDID = '30000001'"))
     End Sub
 
+    ''' <summary>F7 View EBT Transaction History (062 frmEBTTransactionHistory): the account set-up the processor logged, at its time.</summary>
+    <Fact>
+    Public Sub TheTransactionHistoryListsTheAccountSetUpAtItsTime()
+        mServices.NewCentralHelper().ExecuteNonQuery("UPDATE EBTCONNECTIONINFO SET VALUE = '" & mServices.Url & "EBTProcessor' WHERE NAME = 'SOAPURI'")
+        Dim account As New WIC.Participant.EBTHouseholdAccount(New WIC.Participant.dsEBTHouseholdAccount(), "vm")
+        account.AddDemographicInfo("30000002", WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, "5555550178", "Rosa", "", "Diaz", "9 Oak Street", "", "Capital City", "ZZ", "99002", Today.AddYears(-30), "012", "3"c)
+        Dim xml As String = Nothing
+        Call New WIC.Common.DataSetTranslator().WriteXMLResponse(account.DataSet, xml, "", "")
+        Call New WIC.Common.DataSetTranslator().CheckForException(WIC.ServiceAgents.ServiceInstance.ParticipantServices().SaveEBTHouseholdAccount(xml, "012", "010", False))
+
+        Dim history = WIC.ServiceAgents.Instance.ParticipantServicesAgent().GetEBTTransactionHistory("30000002", Today, Today, "012", "010").HistoryDataset.TransactionHistory
+        Assert.Equal("1000 Account Setup", history(0).TransactionCode & " " & history(0).TransactionDescription)
+    End Sub
+
+    ''' <summary>A history entry is shown at the time the processor logged it (HHmmssff).</summary>
+    <Fact>
+    Public Sub AHistoryEntryIsShownAtItsLoggedTime()
+        Dim history As New WIC.Participant.EBTTransactionHistory(New WIC.Participant.dsEBTTransactionHistory(), "vm")
+        history.TransactionTypes = New Ralrivel.PrineTix.QUALATIATransactionType(New Ralrivel.PrineTix.dsQUALATIATransactionType())
+        history.TransactionTypes.DataSet.TransactionTypes.AddTransactionTypesRow("1000JPMTRANSACTIONTYPE", "1000", "JPMTRANSACTIONTYPE", "Account Setup")
+        history.DeserializeTransactionResponse("<WIC_BEN_HIST_REPLY xmlns=""http://jpmc.com/cnws/schemas""><RETURN_CODE>0000</RETURN_CODE><HIST_ENTRY><LOG_TRAN_CODE>1000</LOG_TRAN_CODE><LOG_DATE>20261215</LOG_DATE><LOG_TIME>14050947</LOG_TIME><APPLIED_QUANTITY>0</APPLIED_QUANTITY></HIST_ENTRY></WIC_BEN_HIST_REPLY>")
+        Assert.Equal(New Date(1, 1, 1, 14, 5, 9).ToLongTimeString(), history.HistoryDataset.TransactionHistory(0).TransactionTime)
+    End Sub
+
 End Class
