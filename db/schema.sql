@@ -3178,7 +3178,9 @@ CREATE TABLE DIRECTDISTRIBUTIONTRANSITEM (
     PRIMARY KEY (DIRECTDISTRIBUTIONTRANSID, LINEITEMSEQ)
 );
 
--- FOODINSTRUMENTITEMREDEEMED: Mapping/FoodInstrumentItemRedeemedMapping.vb
+-- FOODINSTRUMENTITEMREDEEMED: Mapping/FoodInstrumentItemRedeemedMapping.vb; the EBT processor's redemption file rows
+-- (052 QUALATIARedeemedBenefitsImport) with their transaction, vendor, category, business day and file name, their
+-- amounts in dollars and cents
 CREATE TABLE FOODINSTRUMENTITEMREDEEMED (
     REDEEMEDITEMID int NOT NULL,
     FOODINSTRUMENTID int NULL,
@@ -3188,13 +3190,20 @@ CREATE TABLE FOODINSTRUMENTITEMREDEEMED (
     UPCPACKAGESIZEUNITS decimal(18,2) NULL,
     CARDNUMBER varchar(16) NULL,
     PURCHASEDATE datetime NULL,
-    PAIDAMOUNT int NULL,
-    CLAIMAMOUNT int NULL,
+    PAIDAMOUNT decimal(18,2) NULL,
+    CLAIMAMOUNT decimal(18,2) NULL,
     CREATEUSERID varchar(20) NULL,
     CREATEDTTM datetime NULL,
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     INVENTORYLOCATIONID int NULL,
+    TRANSACTIONTYPE varchar(2) NULL,
+    TRANSACTIONCODE varchar(10) NULL,
+    VENDORID varchar(7) NULL,
+    FOODCATEGORYCD varchar(2) NULL,
+    FOODSUBCATEGORYCD varchar(3) NULL,
+    BusinessDay datetime NULL,
+    FILENAME varchar(100) NULL,
     PRIMARY KEY (REDEEMEDITEMID)
 );
 

@@ -217,4 +217,30 @@ Public Class VendorListOnlineJobTests
         Assert.Equal("DESCRIPTION", grouped.Columns(1).ColumnName.ToUpperInvariant())
     End Sub
 
+    ''' <summary>
+    ''' V10: EBT Redemption Data lists the redemptions of the vendor chosen (the import's zero-padded retailer number) in
+    ''' the dates, summed per vendor as Claimed vs Paid asks, in dollars and cents.
+    ''' </summary>
+    <Fact>
+    Public Sub RedemptionsOfTheVendorChosenAreSummedClaimedVsPaid()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('361', 'Ash Grocery', '3')")
+        For Each row In {"9101, '0000361', 4.59, 4.59", "9102, '0000361', 3.29, 3.10", "9103, '0000362', 9.18, 9.18"}
+            central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTITEMREDEEMED (REDEEMEDITEMID, VENDORID, CLAIMAMOUNT, PAIDAMOUNT, TRANSACTIONCODE, BusinessDay) VALUES (" & row & ", '305', '2026-12-01')")
+        Next
+        Dim columns As New List(Of WIC.Common.Utilities.EBTQueryColumns) From {WIC.Common.Utilities.EBTQueryColumns.TradeName,
+            WIC.Common.Utilities.EBTQueryColumns.SumPaidAmount, WIC.Common.Utilities.EBTQueryColumns.SumClaimedAmount, WIC.Common.Utilities.EBTQueryColumns.DiffClaimedPaid}
+        Dim names As New List(Of String) From {"Vendor name", "Sum Paid Amount", "Sum Claimed Amount", "Diff Claimed Paid"}
+
+        Dim xml As String = ServiceInstance.VendorServices().GetRedemptionData(WIC.Common.Utilities.FromObjectToXML(names), WIC.Common.Utilities.FromObjectToXML(columns),
+            #11/15/2026#, #12/15/2026#, "361", WIC.Common.Utilities.PurchaseType.AllPurchases, "", "", "--", "---", "", True)
+
+        Dim found As New DataSet()
+        found.ReadXml(New IO.StringReader(xml))
+        Dim sums As DataRow = found.Tables(0).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal("Ash Grocery", sums("Vendor name"))
+        Assert.Equal(7.69D, CDec(sums("Sum Paid Amount")))
+        Assert.Equal(0.19D, CDec(sums("Diff Claimed Paid")))
+    End Sub
+
 End Class

@@ -3,7 +3,7 @@
 ' holds, written from their callers (the vendor windows of 040, 036 and 064, the reference utility's 066), doing their
 ' work on the central database through the vendor manager and 059's violation type, monitor area and notification
 ' classes; the corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT, the vendors EBT Redemption
-' Data picks from, the retail items (064 frmManageRetailItems) and the vendors' above-50% flags (064 frmAbove50PercentVendors).
+' Data picks from and its search of the EBT processor's redemptions (FOODINSTRUMENTITEMREDEEMED, by business day), the retail items (064 frmManageRetailItems) and the vendors' above-50% flags (064 frmAbove50PercentVendors).
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -112,15 +112,98 @@ Namespace Global.WicServicesStandIn.Operations
             Return data
         End Function
 
-        ''' <summary>The vendors EBT Redemption Data picks from (064 frmEBTRedemption binds VendorID and TradeName), by name.</summary>
+        ''' <summary>The vendors EBT Redemption Data picks from (064 frmEBTRedemption binds VendorID and TradeName), by name, after
+        ''' the vendor "0" that its search takes for all vendors.</summary>
         Public Function GetRedemptionVendors() As DataSet
             Dim vendors As New WIC.Vendor.dsEBTRedemption
             Try
-                DBHelper.FillTable("SELECT VENDORID AS VendorID, TRADENAME AS TradeName FROM VENDOR ORDER BY TRADENAME", vendors.Tables("Vendor"))
+                DBHelper.FillTable("SELECT VendorID, TradeName FROM (SELECT '0' AS VendorID, 'All Vendors' AS TradeName, 0 AS Sorted UNION ALL SELECT VENDORID, TRADENAME, 1 FROM VENDOR) v ORDER BY Sorted, TradeName", vendors.Tables("Vendor"))
             Finally
                 DBHelper.DatabaseConnection.Close()
             End Try
             Return vendors
+        End Function
+
+        ''' <summary>
+        ''' The redemptions EBT Redemption Data lists (064 frmEBTRedemption): the columns it asks for (EBTQueryColumns, named
+        ''' as it displays them; the summary ones summed over the others), of the redeemed items whose business day falls in
+        ''' the dates, as 059 EBTRedemption's where clause picks them (vendor "0" all, "--"/"---" no category/subcategory,
+        ''' compliance buys by their food instrument, card number and UPC by their start, with or without leading zeros).
+        ''' </summary>
+        Public Function GetRedemptionData(ByVal colNamesXMLString As String, ByVal colEnumsXMLString As String, ByVal startDate As Date, ByVal endDate As Date, ByVal vendorID As String, ByVal complianceBuys As WIC.Common.Utilities.PurchaseType, ByVal cardNumber As String, ByVal upcCode As String, ByVal strFoodCategoryCd As String, ByVal strFoodSubCategoryCd As String, ByVal participationMonth As String, ByVal ebtCutOff As Boolean) As String
+            Dim names As List(Of String) = CType(WIC.Common.Utilities.FromXMLToObject(colNamesXMLString, GetType(List(Of String))), List(Of String))
+            Dim columns As List(Of WIC.Common.Utilities.EBTQueryColumns) = CType(WIC.Common.Utilities.FromXMLToObject(colEnumsXMLString, GetType(List(Of WIC.Common.Utilities.EBTQueryColumns))), List(Of WIC.Common.Utilities.EBTQueryColumns))
+            Dim selected As New List(Of String), grouped As New List(Of String), summed As Boolean = False
+            For i As Integer = 0 To columns.Count - 1
+                Dim expression As String = RedemptionColumn(columns(i))
+                If columns(i) >= WIC.Common.Utilities.EBTQueryColumns.SumPaidAmount Then summed = True Else grouped.Add(expression)
+                selected.Add(expression & " AS [" & names(i) & "]")
+            Next
+            Dim sql As String = "SELECT " & String.Join(", ", selected) & " FROM FOODINSTRUMENTITEMREDEEMED RED" &
+                " LEFT JOIN FOODINSTRUMENT FI ON FI.FOODINSTRUMENTID = RED.FOODINSTRUMENTID LEFT JOIN FOODINSTRUMENTSET FIS ON FIS.FOODINSTRUMENTSETID = FI.FOODINSTRUMENTSETID" &
+                " LEFT JOIN (SELECT DISTINCT FoodInstrumentId AS FOODINSTRUMENTID FROM COMPLIANCEBUYFI) CFI ON CFI.FOODINSTRUMENTID = RED.FOODINSTRUMENTID" &
+                " LEFT JOIN VENDOR V ON CAST(V.VENDORID AS int) = CAST(RED.VENDORID AS int) LEFT JOIN EbtAuthorizedUpc UPC ON UPC.UpcCd = RED.UPCCD" &
+                " WHERE RED.BusinessDay IS NOT NULL AND RED.BusinessDay BETWEEN @start AND @end"
+            If complianceBuys = WIC.Common.Utilities.PurchaseType.NoComplianceBuys Then sql &= " AND CFI.FOODINSTRUMENTID IS NULL"
+            If complianceBuys = WIC.Common.Utilities.PurchaseType.ComplianceBuysOnly Then sql &= " AND CFI.FOODINSTRUMENTID IS NOT NULL"
+            If vendorID <> "0" Then sql &= " AND RED.VENDORID = @vendor"
+            If Not String.IsNullOrEmpty(strFoodCategoryCd) AndAlso strFoodCategoryCd <> "--" Then sql &= " AND RED.FOODCATEGORYCD = @cat"
+            If Not String.IsNullOrEmpty(strFoodSubCategoryCd) AndAlso strFoodSubCategoryCd <> "---" Then sql &= " AND RED.FOODSUBCATEGORYCD = @subcat"
+            If Not String.IsNullOrEmpty(participationMonth) Then sql &= " AND FIS.PARTICIPATIONDATE = @month"
+            If Not String.IsNullOrEmpty(cardNumber) Then sql &= " AND (RED.CARDNUMBER LIKE @card + '%' OR RED.CARDNUMBER LIKE @cardTrimmed + '%')"
+            If Not String.IsNullOrEmpty(upcCode) Then sql &= " AND (RED.UPCCD LIKE @upc + '%' OR RED.UPCCD LIKE @upcTrimmed + '%')"
+            If summed AndAlso grouped.Count > 0 Then sql &= " GROUP BY " & String.Join(", ", grouped)
+            Dim found As New DataSet()
+            found.Tables.Add(New DataTable("Redemption"))
+            Try
+                Using command As New SqlClient.SqlCommand(sql, CType(DBHelper.DatabaseConnection, SqlClient.SqlConnection))
+                    command.Parameters.AddWithValue("@start", startDate.Date)
+                    command.Parameters.AddWithValue("@end", endDate.Date)
+                    command.Parameters.AddWithValue("@vendor", If(vendorID, "").PadLeft(7, "0"c))
+                    command.Parameters.AddWithValue("@cat", If(strFoodCategoryCd, ""))
+                    command.Parameters.AddWithValue("@subcat", If(strFoodSubCategoryCd, ""))
+                    command.Parameters.AddWithValue("@month", If(participationMonth, ""))
+                    command.Parameters.AddWithValue("@card", If(cardNumber, ""))
+                    command.Parameters.AddWithValue("@cardTrimmed", If(cardNumber, "").TrimStart("0"c))
+                    command.Parameters.AddWithValue("@upc", If(upcCode, ""))
+                    command.Parameters.AddWithValue("@upcTrimmed", If(upcCode, "").TrimStart("0"c))
+                    Call New SqlClient.SqlDataAdapter(command).Fill(found.Tables(0))
+                End Using
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return found.GetXml()
+        End Function
+
+        Private Shared Function RedemptionColumn(ByVal column As WIC.Common.Utilities.EBTQueryColumns) As String
+            Select Case column
+                Case WIC.Common.Utilities.EBTQueryColumns.CardNumber : Return "RED.CARDNUMBER"
+                Case WIC.Common.Utilities.EBTQueryColumns.ClaimAmount : Return "RED.CLAIMAMOUNT"
+                Case WIC.Common.Utilities.EBTQueryColumns.ItemCatCode : Return "RED.FOODCATEGORYCD"
+                Case WIC.Common.Utilities.EBTQueryColumns.ItemSubCategoryCode : Return "RED.FOODSUBCATEGORYCD"
+                Case WIC.Common.Utilities.EBTQueryColumns.PaidAmount : Return "RED.PAIDAMOUNT"
+                Case WIC.Common.Utilities.EBTQueryColumns.PurchaseDatetime : Return "RED.PURCHASEDATE"
+                Case WIC.Common.Utilities.EBTQueryColumns.RedeemedQuantity : Return "RED.REDEEMEDQUANTITY"
+                Case WIC.Common.Utilities.EBTQueryColumns.TradeName : Return "V.TRADENAME"
+                Case WIC.Common.Utilities.EBTQueryColumns.UPCCode : Return "RED.UPCCD"
+                Case WIC.Common.Utilities.EBTQueryColumns.UPCPackageSizeUnits : Return "RED.UPCPACKAGESIZEUNITS"
+                Case WIC.Common.Utilities.EBTQueryColumns.ComplianceBuy : Return "CASE WHEN CFI.FOODINSTRUMENTID IS NULL THEN 'N' ELSE 'Y' END"
+                Case WIC.Common.Utilities.EBTQueryColumns.DistItemID : Return "RED.DISTRIBUTIONITEMID"
+                Case WIC.Common.Utilities.EBTQueryColumns.Filename : Return "RED.FILENAME"
+                Case WIC.Common.Utilities.EBTQueryColumns.FoodInstrumentID : Return "RED.FOODINSTRUMENTID"
+                Case WIC.Common.Utilities.EBTQueryColumns.PurchaseDate : Return "CONVERT(varchar(10), RED.PURCHASEDATE, 101)"
+                Case WIC.Common.Utilities.EBTQueryColumns.RedItemID : Return "RED.REDEEMEDITEMID"
+                Case WIC.Common.Utilities.EBTQueryColumns.TransCode : Return "RED.TRANSACTIONCODE"
+                Case WIC.Common.Utilities.EBTQueryColumns.VendorID : Return "RED.VENDORID"
+                Case WIC.Common.Utilities.EBTQueryColumns.ParticipationMonth : Return "FIS.PARTICIPATIONDATE"
+                Case WIC.Common.Utilities.EBTQueryColumns.ItemDescription : Return "UPC.UpcDESCRIPTION"
+                Case WIC.Common.Utilities.EBTQueryColumns.PaidDatetime : Return "FI.PAIDDATE"
+                Case WIC.Common.Utilities.EBTQueryColumns.SumPaidAmount : Return "CAST(SUM(RED.PAIDAMOUNT) AS decimal(18,2))"
+                Case WIC.Common.Utilities.EBTQueryColumns.SumClaimedAmount : Return "CAST(SUM(RED.CLAIMAMOUNT) AS decimal(18,2))"
+                Case WIC.Common.Utilities.EBTQueryColumns.SumRedeemedQty : Return "CAST(SUM(RED.REDEEMEDQUANTITY) AS decimal(18,2))"
+                Case WIC.Common.Utilities.EBTQueryColumns.UPCCount : Return "COUNT(RED.UPCCD)"
+                Case Else : Return "CAST(SUM(RED.CLAIMAMOUNT) - SUM(RED.PAIDAMOUNT) AS decimal(18,2))"
+            End Select
         End Function
 
         ''' <summary>The e-mail notification list (066 frmNotification), by 059's EBTNotification.</summary>
