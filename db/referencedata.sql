@@ -1185,6 +1185,20 @@ INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, INBOUNDFOLDER) VAL
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('FileArchivePath', 'EBT/Archive');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('QUALATIAReturnFileServiceInterval', '15');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('EBTReconciliationDaysBack', '30');
+-- The EBT batch files sent to the processor (041 BatchProcessManager.SendEbtBatchFiles, VendorList's Send EBT Vendor
+-- File): the folder they are written to for it, each file's name and its batch transaction type (the
+-- EBTBatchFileNames the EBT management window numbers them by).
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('FileSendPath', 'EBT/Send');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('CatSubcatFileName', 'WICCATSUB');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('CatSubcatTransactionType', 'CATSUBCAT');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('APLFileName', 'WICAPL');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('APLTransactionType', 'APL');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('VendorFileName', 'WICVENDOR');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('AuthVendorTransactionType', 'VENDOR');
+-- When the category and product lists were last sent (the files' UpdateCatSubcatLastTransmitDate and
+-- UpdateAPLLastTransmitDate set them; none yet: the first sending sends all).
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('CatSubcatLastTransmitDate', NULL);
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('APLLastTransmitDate', NULL);
 -- The EBT processor's online gateway (052 QUALATIATransaction.SendOnlineTransaction posts to SOAPURI with the message's
 -- SOAP action; the stand-in: stubs/WicServices EbtProcessor), this state's ids with it and the device's id and token,
 -- encrypted as QUALATIATransaction decrypts them (WICDEVICE01, WICTOKEN01).

@@ -11094,11 +11094,13 @@ CREATE TABLE EBTTRANSACTIONLOG (
 );
 
 -- EBTBATCHTRANSACTIONLOG: the log of the EBT batch files sent to the processor, one row per file (052
--- QUALATIABatchFileSequenceNumber: a batch file type's next sequence number is its highest UNIQUEMESSAGEID plus 1).
+-- QUALATIABatchFileSequenceNumber: a batch file type's next sequence number is its highest UNIQUEMESSAGEID plus 1;
+-- 052 QUALATIATransaction.SendBatchFile logs each file sent, with the household it names, none for a batch file).
 CREATE TABLE EBTBATCHTRANSACTIONLOG (
     UNIQUEMESSAGEID varchar(20) NOT NULL,
     TRANSACTIONBEGINDATE datetime NULL,
     USERID varchar(20) NULL,
+    HOUSEHOLDID varchar(15) NULL,
     BATCHTRANSACTIONTYPE varchar(20) NOT NULL,
     TRANSACTIONENDDATE datetime NULL,
     OUTCOMETYPEID int NULL,

@@ -243,4 +243,23 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(0.19D, CDec(sums("Diff Claimed Paid")))
     End Sub
 
+    ''' <summary>
+    ''' V10: Send EBT Vendor File writes the vendor file for the EBT processor through the batch files' export: an
+    ''' enrolled vendor to keep ('01') and a terminated one to take out ('02', deactivated at its status change).
+    ''' </summary>
+    <Fact>
+    Public Sub TheVendorFileSentNamesEachAuthorizedVendorWithItsAction()
+        Dim central = mServices.NewCentralHelper()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "wic-ebt-send-" & Guid.NewGuid().ToString("N"))
+        central.ExecuteNonQuery("UPDATE EBTCONNECTIONINFO SET VALUE = '" & folder & "' WHERE NAME = 'FileSendPath'")
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, LASTSTATUSCHANGEDATE) VALUES ('371', 'Yew Market', '4', '2026-11-30')")
+
+        ServiceInstance.VendorServices().TransmitEBTVendorFile()
+
+        Dim lines As String() = IO.File.ReadAllLines(IO.Path.Combine(folder, "WICVENDOR"))
+        Assert.StartsWith("HDVENDOR", lines(0))
+        Assert.Contains(lines, Function(l) l.StartsWith("DT010000101Corner Grocery"))
+        Assert.Contains(lines, Function(l) l.StartsWith("DT020000371Yew Market") AndAlso l.Contains("20261130"))
+    End Sub
+
 End Class

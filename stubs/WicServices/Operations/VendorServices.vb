@@ -3,7 +3,8 @@
 ' holds, written from their callers (the vendor windows of 040, 036 and 064, the reference utility's 066), doing their
 ' work on the central database through the vendor manager and 059's violation type, monitor area and notification
 ' classes; the corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT, the vendors EBT Redemption
-' Data picks from and its search of the EBT processor's redemptions (FOODINSTRUMENTITEMREDEEMED, by business day), the retail items (064 frmManageRetailItems) and the vendors' above-50% flags (064 frmAbove50PercentVendors).
+' Data picks from and its search of the EBT processor's redemptions (FOODINSTRUMENTITEMREDEEMED, by business day), the vendor
+' file sent to the processor (041's export), the retail items (064 frmManageRetailItems) and the vendors' above-50% flags (064 frmAbove50PercentVendors).
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -204,6 +205,12 @@ Namespace Global.WicServicesStandIn.Operations
                 Case WIC.Common.Utilities.EBTQueryColumns.UPCCount : Return "COUNT(RED.UPCCD)"
                 Case Else : Return "CAST(SUM(RED.CLAIMAMOUNT) - SUM(RED.PAIDAMOUNT) AS decimal(18,2))"
             End Select
+        End Function
+
+        ''' <summary>Send EBT Vendor File (040 frmVendorList): the EBT batch files sent to the processor by 041's vendor file
+        ''' export (BatchProcessManager.SendEbtBatchFiles: categories, approved products, then the vendors); its error text.</summary>
+        Public Function TransmitEBTVendorFile() As String
+            Return New WIC.BatchProcess.BatchProcessManager().SendEbtBatchFiles()
         End Function
 
         ''' <summary>The e-mail notification list (066 frmNotification), by 059's EBTNotification.</summary>
