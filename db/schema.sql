@@ -3184,7 +3184,9 @@ CREATE TABLE DIRECTDISTRIBUTIONTRANSITEM (
     PRIMARY KEY (DIRECTDISTRIBUTIONTRANSID, LINEITEMSEQ)
 );
 
--- FOODINSTRUMENTITEMREDEEMED: Mapping/FoodInstrumentItemRedeemedMapping.vb
+-- FOODINSTRUMENTITEMREDEEMED: Mapping/FoodInstrumentItemRedeemedMapping.vb; the EBT processor's redemption file rows
+-- (052 QUALATIARedeemedBenefitsImport) with their transaction, vendor, category, business day and file name, their
+-- amounts in dollars and cents
 CREATE TABLE FOODINSTRUMENTITEMREDEEMED (
     REDEEMEDITEMID int NOT NULL,
     FOODINSTRUMENTID int NULL,
@@ -3194,13 +3196,20 @@ CREATE TABLE FOODINSTRUMENTITEMREDEEMED (
     UPCPACKAGESIZEUNITS decimal(18,2) NULL,
     CARDNUMBER varchar(16) NULL,
     PURCHASEDATE datetime NULL,
-    PAIDAMOUNT int NULL,
-    CLAIMAMOUNT int NULL,
+    PAIDAMOUNT decimal(18,2) NULL,
+    CLAIMAMOUNT decimal(18,2) NULL,
     CREATEUSERID varchar(20) NULL,
     CREATEDTTM datetime NULL,
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     INVENTORYLOCATIONID int NULL,
+    TRANSACTIONTYPE varchar(2) NULL,
+    TRANSACTIONCODE varchar(10) NULL,
+    VENDORID varchar(7) NULL,
+    FOODCATEGORYCD varchar(2) NULL,
+    FOODSUBCATEGORYCD varchar(3) NULL,
+    BusinessDay datetime NULL,
+    FILENAME varchar(100) NULL,
     PRIMARY KEY (REDEEMEDITEMID)
 );
 
@@ -11071,11 +11080,13 @@ CREATE TABLE EBTTRANSACTIONLOG (
 );
 
 -- EBTBATCHTRANSACTIONLOG: the log of the EBT batch files sent to the processor, one row per file (052
--- QUALATIABatchFileSequenceNumber: a batch file type's next sequence number is its highest UNIQUEMESSAGEID plus 1).
+-- QUALATIABatchFileSequenceNumber: a batch file type's next sequence number is its highest UNIQUEMESSAGEID plus 1;
+-- 052 QUALATIATransaction.SendBatchFile logs each file sent, with the household it names, none for a batch file).
 CREATE TABLE EBTBATCHTRANSACTIONLOG (
     UNIQUEMESSAGEID varchar(20) NOT NULL,
     TRANSACTIONBEGINDATE datetime NULL,
     USERID varchar(20) NULL,
+    HOUSEHOLDID varchar(15) NULL,
     BATCHTRANSACTIONTYPE varchar(20) NOT NULL,
     TRANSACTIONENDDATE datetime NULL,
     OUTCOMETYPEID int NULL,
