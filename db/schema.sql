@@ -11932,3 +11932,8 @@ CREATE TABLE TemplateItem (
     RetailItemId int NOT NULL,
     PRIMARY KEY (TemplateId, RetailItemId)
 );
+-- VendorPriceRetail, VendorPriceRetailPending, CorporatePriceRetailPending: the retail items' prices of vendors and
+-- those pending of vendors and corporate parents, by which an item is in use (059 VendorManager.IsRetailItemInUse).
+CREATE TABLE VendorPriceRetail (RetailItemId int NOT NULL);
+CREATE TABLE VendorPriceRetailPending (RetailItemId int NOT NULL);
+CREATE TABLE CorporatePriceRetailPending (RetailItemId int NOT NULL);

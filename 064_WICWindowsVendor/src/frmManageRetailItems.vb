@@ -107,6 +107,7 @@ Public Class frmManageRetailItems
             colSize.DataPropertyName = "Size"
             colActive.DataPropertyName = "Active"
 
+            colDistributionItem.CellTemplate = New WIC.Windows.Common.DataGridViewValueComboBoxCell
             colDistributionItem.DataPropertyName = "DISTRIBUTIONITEMID"
             colDistributionItem.DisplayMember = "DESCRIPTION"
             colDistributionItem.ValueMember = "DISTRIBUTIONITEMID"
@@ -255,7 +256,8 @@ Public Class frmManageRetailItems
                 Me.Close()
             End If
         Catch ex As Exception
-            ' The button's DialogResult of OK would otherwise close the form after a failed save.
+            ' Only a saved change sets OK, which closes the form; the button has no DialogResult of its own, as
+            ' Mono closes a modal form as soon as its button sets one.
             Me.DialogResult = System.Windows.Forms.DialogResult.None
             HandleException(ex, Me.Text)
         Finally
