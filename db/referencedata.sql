@@ -1178,6 +1178,9 @@ INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME) VALUES ('VPS', 'Ve
 -- The vendors' e-mail and fax settings (065 frmMain's Vendor Setup: process EMAIL or FAX of system VENDOR).
 INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, FROMEMAILADDRESS) VALUES ('EMAIL', 'VENDOR', 'localhost', 'wic.vendors@state.example');
 INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME) VALUES ('FAX', 'VENDOR', 'localhost');
+-- The bank payment files of the state office's site (config/EODProcess.xml; 041 BatchProcessManager.BankFileProcess): they
+-- arrive in Banking/Receive (below the web services' working folder) and are moved to Banking/Posted once imported.
+INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, INBOUNDFOLDER, INBOUNDPOSTFOLDER, RECEIVEFILEMASK) VALUES ('WICEOD', 'BANKING', 'localhost', 'Banking/Receive', 'Banking/Posted', 'PD*.txt');
 -- The EBT settings that the EBT management window shows and saves (007 frmEBTManagementUtil, Y4; 052
 -- QUALATIAConnectionInfo updates these rows): the folder the EBT batch files are received in (system JPMTRANSSPIRITFTP),
 -- their archive folder, the minutes between checks for return files and the days back reconciled.

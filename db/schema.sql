@@ -2662,6 +2662,22 @@ CREATE TABLE EVENTLOG (
     PRIMARY KEY (EVENTLOGID)
 );
 
+-- FOODINSTRUMENTSERIALCONSIGNMENT: WIC/Common/Mapping/FoodInstrumentSerialConsignmentMapping.vb (the serial number ranges
+-- consigned to each machine; 041 ProcessBankingFile names the machine of a paid serial number that was never issued)
+CREATE TABLE FOODINSTRUMENTSERIALCONSIGNMENT (
+    MACHINEID varchar(100) NOT NULL,
+    STARTINGID int NOT NULL,
+    ProgramCode varchar(1) NOT NULL,
+    DeliverySystemType varchar(1) NOT NULL,
+    ENDINGID int NULL,
+    LASTUSEDID int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (MACHINEID, STARTINGID, ProgramCode, DeliverySystemType)
+);
+
 -- HEALTHFACILITY: WIC/Common/Mapping/HealthFacilityMapping.vb
 CREATE TABLE HEALTHFACILITY (
     HEALTHFACILITYID int NOT NULL,

@@ -94,7 +94,7 @@ Public Class BatchProcessManager
             End If
 
             ' Only the first file listed for the day is imported.
-            bankFile = aImportManager.ProcessFile(files(0).FullName, New WIC.FoodInstruments.BankingPaidFileDetail(), WIC.Common.Utilities.FilePortion.Detail)
+            bankFile = aImportManager.ProcessFile(files(0).FullName, New WIC.FoodInstruments.BankingPaidFileDetail(), WIC.Common.Utilities.FilePortion.All)
             ' A file already moved for this day is refused, so the same payments are not
             ' posted twice.
             If aImportManager.DoesMovedFileExistsForThisDay(bankFile) Then

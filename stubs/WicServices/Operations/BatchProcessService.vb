@@ -4,7 +4,8 @@
 ' and COMMREQUEST), the next number of an EBT batch file (052 QUALATIABatchFileSequenceNumber over
 ' EBTBATCHTRANSACTIONLOG), and the EBT processor's data files and logs, which this machine cannot reach: those
 ' operations answer that the processor is not available. The conflict check of the scheduling windows (039 J1-J3)
-' reads its answer as the Translator's XML even when no conflicting process runs.
+' reads its answer as the Translator's XML even when no conflicting process runs. The bank payment file import of the
+' bank exceptions window (061 frmProcessBankingFile, Fm5) answers its message and message box style.
 
 Imports Ralrivel.PrineTix
 
@@ -18,6 +19,18 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function IsAnyConflictFound(ByVal ProcessId As String) As String
             Dim xml As String = Nothing
             Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(CObj(New WIC.BatchProcess.BatchProcessManager().IsAnyConflictFound(ProcessId)), xml)
+            Return xml
+        End Function
+
+        ''' <summary>Imports the site's bank payment file of the day given (041 BatchProcessManager); the message and its box
+        ''' style as the agent reads them (046 MessageBoxData, the style as its number).</summary>
+        Public Function BankFileProcess(ByVal stateOrItoSite As String, ByVal fileDate As Date, ByVal UserID As String) As String
+            Dim style As MsgBoxStyle = MsgBoxStyle.Exclamation
+            Dim answer As New WIC.Common.MessageBoxData()
+            answer.Prompt = New WIC.BatchProcess.BatchProcessManager().BankFileProcess(stateOrItoSite, fileDate, style, UserID)
+            answer.Style = CInt(style).ToString()
+            Dim xml As String = Nothing
+            Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(CObj(answer), xml)
             Return xml
         End Function
 
