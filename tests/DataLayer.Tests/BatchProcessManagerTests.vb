@@ -89,6 +89,30 @@ Public Class BatchProcessManagerTests
         Assert.True(CBool(gate.Invoke(New ScheduleJobAdmin.frmEOMAdministration(), New Object() {status, #5/31/2024#})))
     End Sub
 
+    ''' <summary>Fm5: a site's bank payment file posts the payment of an issued benefit and makes a bank exception of a
+    ''' payment of a benefit never issued (the header, checked first, is read with the details).</summary>
+    <Fact>
+    Public Sub ABankPaymentFilePostsAnIssuedBenefitAndMakesAnExceptionOfOneNeverIssued()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO VENDORSTAMP (STAMPNUMBER, VENDORID) VALUES ('001001', '101')")
+        helper.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, SERIALNO, PROGRAMCODE, DELIVERYSYSTEMTYPE, PRESENTMENTAMT, CREATEDTTM) VALUES (4, '00770001', '0', 'C', 0, '2026-12-01')")
+        Dim detail As String = "RBAY{0}12142026{1}12312026 {1}0010010"
+        ' The site's files arrive in Banking/Receive below the working folder: a fresh one here.
+        Dim workingFolder As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "wic-bank-" & Guid.NewGuid().ToString("N"), "Banking", "Receive")).Parent.Parent.FullName
+        IO.File.WriteAllLines("Banking/Receive/PD121526.txt", {"RAAFRBANKSTATE112152026PD121526  01      0", String.Format(detail, "00770001", "0001850"), String.Format(detail, "00770002", "0002275"), "RA90000002000000000000004125000000000004125"})
+        Dim style As MsgBoxStyle, answer As String
+
+        Try
+            answer = New BatchProcessManager().BankFileProcess("State Office", #12/15/2026#, style, "tester")
+        Finally
+            Environment.CurrentDirectory = workingFolder
+        End Try
+        Assert.Equal("Import of bank file 12/15/2026 complete.", answer)
+        Assert.Equal(18.5D, CDec(helper.ExecuteScalar("SELECT PAIDAMT FROM FOODINSTRUMENT WHERE FOODINSTRUMENTID = 4")))
+        Assert.Equal("29", helper.ExecuteScalar("SELECT ERRORMSGID FROM BANKEXCEPTIONS WHERE SERIALNO = '00770002'"))
+    End Sub
+
     <Fact>
     Public Sub AStuckJobsFilesAreClearedAndTheInterrogatorLogListsEveryProcessUntilPurged()
         Dim manager As New BatchProcessManager()
