@@ -86,6 +86,7 @@ Public Class frmJournalTransaction
                 lblStatusValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.JournalStatus, .JournalStatusCode, False)
                 lblAccountingPeriodValue.Text = .AccountingPeriod.ToString & "/" & .AccountingYear.ToString
                 lblCreatedByValue.Text = .UserId
+                lblJournalTypeValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.JournalType, .JournalTypeCode, False)
                 lblValueTypeValue.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.ValueTypes, .ValueTypeCode, False)
                 lblJournalDescriptionValue.Text = .JournalDescription
                 ' Post Period can be ticked only for period 9 and never in View mode. The designer
