@@ -873,11 +873,40 @@ Public Class Form
         ElseIf TypeOf ctl Is TextBox Then
             Dim c As TextBox = DirectCast(ctl, TextBox)
             AddHandler c.KeyPress, AddressOf UpdateFile
+        ElseIf TypeOf ctl Is DataGridView Then
+            AddHandler DirectCast(ctl, DataGridView).CellPainting, AddressOf CheckBoxCellPainting
+            AddHandler DirectCast(ctl, DataGridView).CellContentClick, AddressOf CheckBoxCellContentClick
         End If
 
         For Each child As Control In ctl.Controls
             AddHandlers(child)
         Next
+    End Sub
+
+    ''' <summary>
+    ''' A check box column whose TrueValue/FalseValue are not Booleans (a 'Y'/'N' column): Mono's check box cell reads
+    ''' only a Boolean value (it drew 'Y' unchecked and a click wrote "True"), so the cell is drawn and toggled by them.
+    ''' </summary>
+    Private Function TrueFalseColumn(ByVal grid As DataGridView, ByVal columnIndex As Integer, ByVal rowIndex As Integer) As DataGridViewCheckBoxColumn
+        If rowIndex < 0 OrElse columnIndex < 0 Then Return Nothing
+        Dim column As DataGridViewCheckBoxColumn = TryCast(grid.Columns(columnIndex), DataGridViewCheckBoxColumn)
+        If column Is Nothing OrElse column.TrueValue Is Nothing OrElse TypeOf column.TrueValue Is Boolean Then Return Nothing
+        Return column
+    End Function
+    Private Sub CheckBoxCellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
+        Dim column As DataGridViewCheckBoxColumn = TrueFalseColumn(DirectCast(sender, DataGridView), e.ColumnIndex, e.RowIndex)
+        If column Is Nothing OrElse e.Handled Then Exit Sub
+        e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
+        CheckBoxRenderer.DrawCheckBox(e.Graphics, New System.Drawing.Point(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2), _
+            If(Object.Equals(e.Value, column.TrueValue), System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal, System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal))
+        e.Handled = True
+    End Sub
+    Private Sub CheckBoxCellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+        Dim grid As DataGridView = DirectCast(sender, DataGridView)
+        Dim column As DataGridViewCheckBoxColumn = TrueFalseColumn(grid, e.ColumnIndex, e.RowIndex)
+        If column Is Nothing OrElse grid(e.ColumnIndex, e.RowIndex).ReadOnly Then Exit Sub
+        grid.CancelEdit()
+        grid(e.ColumnIndex, e.RowIndex).Value = If(Object.Equals(grid(e.ColumnIndex, e.RowIndex).Value, column.TrueValue), column.FalseValue, column.TrueValue)
     End Sub
 
     ''' <summary>

@@ -1,0 +1,25 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+''' <summary>A 'Y'/'N' check box column of a window's grid (the violation types' Active, U5) toggles between its values.</summary>
+Public Class CheckBoxCellTests
+
+    <Fact>
+    Public Sub ClickingTheCheckBoxOfAYRowWritesN()
+        Using form As New DRALENIA.BPDS.Windows.Forms.Form(), grid As New DataGridView(), table As New DataTable()
+            grid.Columns.Add(New DataGridViewCheckBoxColumn With {.Name = "Active", .DataPropertyName = "Active", .TrueValue = "Y", .FalseValue = "N"})
+            table.Columns.Add("Active", GetType(String))
+            table.Rows.Add("Y")
+            form.Controls.Add(grid)
+            grid.DataSource = table
+            form.Show()
+
+            grid.CurrentCell = grid(0, 0)
+            GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})
+            grid.EndEdit()
+
+            Assert.Equal("N", table.Rows(0)("Active"))
+        End Using
+    End Sub
+
+End Class
