@@ -77,4 +77,23 @@ Public Class ReportEngineTests
         File.Delete(output)
     End Sub
 
+    ''' <summary>P8: Average Participants per Formula Type through its shipped definition, whose mapping names the
+    ''' items' collection: each formula's row is in the report.</summary>
+    <Fact>
+    Public Sub TheAverageParticipantsPerFormulaReportHoldsEachFormulasRow()
+        Dim items As New WIC.FoodInstruments.AverageParticipantsPerFormulaItems()
+        Dim item As New WIC.FoodInstruments.AverageParticipantsPerFormulaItem()
+        item.FormulaName = "Infant formula, powder" : item.AverageParticipants = 1.5D
+        items.Add(item)
+        Dim output As String = Path.Combine(Path.GetTempPath(), "wic-formula-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Dim definition As New WIC.Windows.Participant.AverageParticipantsPerFormulaReportDefinition(items, New IReportParameter() {New ReportParameter("RPTHEADING", "Test")})
+        definition.ReportPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Reports", "AverageParticipantsPerFormula.rpt")
+
+        Dim engine As New ReportEngine()
+        engine.CreateReport(definition, New PDFOutputSettings(output))
+
+        Assert.Contains("Infant formula, powder" & vbTab & "1.5", File.ReadAllText(output))
+        File.Delete(output)
+    End Sub
+
 End Class

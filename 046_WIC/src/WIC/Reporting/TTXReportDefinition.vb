@@ -90,8 +90,10 @@ Namespace WIC.Reporting
 
             Dim ds As DataSet = Object2DataSet(mData)
             Dim table As DataTable = Nothing
-            If ds.Tables.Contains(mTTXTableMapping.ClassName) Then
-                table = ds.Tables(mTTXTableMapping.ClassName)
+            ' A mapping may name the collection itself: its items make the first table.
+            Dim className As String = If(mData.GetType().Name = mTTXTableMapping.ClassName AndAlso ds.Tables.Count > 0, ds.Tables(0).TableName, mTTXTableMapping.ClassName)
+            If ds.Tables.Contains(className) Then
+                table = ds.Tables(className)
                 table.TableName = mTTXTableMapping.TTXTableName
             Else
                 table = New DataTable(mTTXTableMapping.TTXTableName)
