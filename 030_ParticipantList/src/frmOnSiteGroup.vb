@@ -1115,6 +1115,9 @@ Public Class frmOnSiteGroup
             If dgMembersOnsite.CurrentCell.ColumnNumber = 0 And dgMembersOnsite.CurrentCell.RowNumber >= 0 Then
 
                 selrow = dgMembersOnsite.CurrentCell.RowNumber
+                ' The check box's own edit of the click is dropped: this handler sets Include itself
+                ' (Mono's grid would otherwise write its stale edit back over it).
+                dgMembersOnsite.EndEdit(dgMembersOnsite.TableStyles(0).GridColumnStyles(0), selrow, True)
                 If mOnSiteListItems.Count > 0 Then
                     If mOnSiteListItems(selrow).Include = True Then
                         mOnSiteListItems(selrow).Include = False
