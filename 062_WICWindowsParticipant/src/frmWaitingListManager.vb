@@ -190,7 +190,8 @@ Public Class frmWaitingListManager
             ' overwrites nudEntries with the number of rows shown.
             iValue = Convert.ToInt32(nudEntries.Value)
             dgWaitingList.DataSource = Nothing
-            dgWaitingList.TableStyles.Clear()
+            ' The table style stays while the list reloads: Mono's grid keeps the columns of a bind
+            ' without one, and the rebind below would then show every property.
             ' Reloads the full list from the service, so each refresh filters fresh data rather
             ' than the result of the previous filter.
             RefreshGrid()
