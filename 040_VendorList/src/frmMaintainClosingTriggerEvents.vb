@@ -79,6 +79,9 @@ Public Class frmMaintainClosingTriggerEvents
 
             ' PopulateEvents fills EventItems, which BindGridView uses to create the rows, so it
             ' must run first. All combo sources are set before the grid is bound.
+            For Each column As DataGridViewComboBoxColumn In New DataGridViewComboBoxColumn() {colEvents, colType, colFollowup}
+                column.CellTemplate = New WIC.Windows.Common.DataGridViewValueComboBoxCell
+            Next
             PopulateEvents()
             PopulateFollowups()
             PopulateType()

@@ -187,6 +187,8 @@ Public Class frmMaintainFoodPriceMultipliers
     Public Sub New(ByVal FormIcon As Icon, ByVal FormTitle As String, Optional ByVal bUsePriceSurveyByDistributionItem As Boolean = False, Optional ByVal bUsePriceSurveyByUPC As Boolean = False)
 
         InitializeComponent()
+        EDIT_PARENT.CellTemplate = New WIC.Windows.Common.DataGridViewValueComboBoxCell
+        EDIT_CHILD.CellTemplate = New WIC.Windows.Common.DataGridViewValueComboBoxCell
         ' FormIcon may be Nothing; otherwise it is cloned so the form holds its own icon.
         Me.Icon = CType(FormIcon?.Clone(), Icon)
         Me.Text = FormTitle

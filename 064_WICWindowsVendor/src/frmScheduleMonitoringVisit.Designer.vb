@@ -47,7 +47,6 @@ Partial Class frmScheduleMonitoringVisit
         '
         'btnOK
         '
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.Location = New System.Drawing.Point(245, 106)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(71, 23)

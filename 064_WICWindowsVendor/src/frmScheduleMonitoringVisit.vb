@@ -373,8 +373,8 @@ Public Class frmScheduleMonitoringVisit
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
-            ' btnOK's DialogResult is OK in the designer, so without resetting it to None a failed
-            ' Verify or save would still close the dialog.
+            ' Only a verified and saved visit (or Search mode) sets OK, which closes the dialog; btnOK
+            ' has no DialogResult of its own, as Mono closes a modal form as soon as its button sets one.
             Me.DialogResult = System.Windows.Forms.DialogResult.None 'Don't allow the dialog to close so that they can  
             Me.HandleException(ex, Me.Text)
         Finally
