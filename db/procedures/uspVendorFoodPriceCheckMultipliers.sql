@@ -3,8 +3,8 @@
 -- through 050 FoodInstrumentsManager.CheckVendorFoodPriceMultipliers, which names the result Results/Result): SUCCESS 1 and
 -- a question in MESSAGE when vendors' price lists hold prices of their own for a secondary item of the pairs (a price the
 -- multiplier of its primary item stands for), else SUCCESS 0.
--- Parameters: @pPrimaryDistributionItemIDs varchar, @pSecondaryDistributionItemIDs varchar (lists of ids paired by position;
--- each optional)
+-- Parameters: @pPrimaryDistributionItemIDs varchar, @pSecondaryDistributionItemIDs varchar (lists of ids
+-- paired by position; each optional)
 SET NOCOUNT ON;
 SELECT CASE WHEN COUNT(*) > 0 THEN '1' ELSE '0' END AS SUCCESS,
        CASE WHEN COUNT(*) > 0 THEN 'Vendor price lists hold prices for ' + group_concat(DESCRIPTION, ', ')

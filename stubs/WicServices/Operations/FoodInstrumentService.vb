@@ -6,7 +6,8 @@
 ' frmComplianceBuyManagement's benefit grids list each one's DESCRIPTION by its DISTRIBUTIONITEMID), the rows 050's
 ' FoodDistributionItemMapping reads; the EBT categories and subcategories (064 frmEBTRedemption, the EBT transaction
 ' history, 066 frmCatSubcatMaint), as the agent's offline branch loads them (050 EbtCategories), and their save
-' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read the saved data set back).
+' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read the saved data set back); the
+' food price multipliers' save (040 frmMaintainFoodPriceMultipliers).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -43,6 +44,14 @@ Namespace Global.WicServicesStandIn.Operations
             Dim categories As New WIC.FoodInstruments.EbtCategories(data)
             categories.SaveCatSubcats()
             Return categories.DataSet
+        End Function
+
+        ''' <summary>The food price multipliers (040 frmMaintainFoodPriceMultipliers), by 050's SaveVendorDistPriceMultiplier,
+        ''' which the agent's offline branch calls under another name; the data set saved, as the XML the agent reads back.</summary>
+        Public Function SaveVendorFoodPriceMultiplier(ByVal ds As DataSet) As String
+            Dim data As New WIC.FoodInstruments.dsDistFoodPriceMultiplier()
+            data.Merge(ds)
+            Return New WIC.FoodInstruments.FoodInstrumentsManager().SaveVendorDistPriceMultiplier(data).GetXml()
         End Function
 
         Private Shared Function AsText(ByVal mode As WIC.Common.Utilities.EBTBenefitMessageMode) As String
