@@ -232,6 +232,7 @@ Partial Public Class VendorManager
 
     Public Sub SaveClosingFollowupActivity(ByVal dsActivities As DataSet)
         Try
+            DBHelper.BeginTrans()
             Dim dtActivities As New DataTable
             Dim row As DataRow
 
