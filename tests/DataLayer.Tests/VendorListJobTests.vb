@@ -61,4 +61,36 @@ Public Class VendorListJobTests
         Assert.Equal(1, VendorAlerts.Alert.GetAlertData("000211").Rows.Count)
     End Sub
 
+    ''' <summary>V11: a milk gallon to half gallon multiplier is saved, and the check before the next save asks about it once a
+    ''' vendor's price list holds a price of the half gallon.</summary>
+    <Fact>
+    Public Sub AFoodPriceMultiplierIsSavedAndChecked()
+        Dim sent As New WIC.FoodInstruments.dsDistFoodPriceMultiplier
+        Dim row = sent.FoodPriceMultiplier.NewFoodPriceMultiplierRow()
+        row.DistributionItemId = "201" : row.ChildDistributionItemId = "205" : row.Multiplier = "0.5" : row.UserId = "clinic1"
+        sent.FoodPriceMultiplier.AddFoodPriceMultiplierRow(row)
+        Instance.FoodInstrumentServiceAgent().SaveVendorFoodPriceMultiplier(sent)
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO VENDORPRICE (VENDORID, PRICELISTDATE, DISTRIBUTIONITEMID, VENDORPRICE) VALUES ('000221', '2026-01-01', 205, 2.10)")
+
+        Dim check = Instance.FoodInstrumentServiceAgent().CheckVendorFoodPriceMultipliers("201", "205")
+
+        Assert.Equal(0.5, CDbl(helper.ExecuteScalar("SELECT MULTIPLIER FROM FOODDISTRIBUTIONITEMPRICEMULTIPLIER WHERE DISTRIBUTIONITEMID = 201 AND CHILDDISTRIBUTIONITEMID = 205")))
+        Assert.Equal("1", check.Tables(0).Rows(0)("SUCCESS"))
+    End Sub
+
+    ''' <summary>V11: a closing trigger (an event closed with its follow-up) is saved as the window sends it.</summary>
+    <Fact>
+    Public Sub AClosingTriggerIsSaved()
+        Dim activities As New System.Data.DataTable()
+        activities.Columns.Add("OpeningTypeID", GetType(Integer)) : activities.Columns.Add("Type", GetType(Integer)) : activities.Columns.Add("ClosingTypeID", GetType(Integer))
+        activities.Rows.Add(3, 1, 24)
+        Dim sent As New System.Data.DataSet()
+        sent.Tables.Add(activities)
+
+        Call New WIC.Vendor.VendorManager().SaveClosingFollowupActivity(sent)
+
+        Assert.Equal(24, CInt(mServer.NewHelper().ExecuteScalar("SELECT ClosingTypeID FROM ClosingFollowupActivity WHERE OpeningTypeID = 3")))
+    End Sub
+
 End Class
