@@ -10404,27 +10404,20 @@ CREATE TABLE V_VENDOR_COMPLAINT (
     FollowupDate datetime NULL
 );
 
--- V_VENDOR_FOODPRICES (a view in the product; a table here): Mapping/VendorFoodPriceListItemMapping.vb, Mapping/VendorPriceListItemMapping.vb
-CREATE TABLE V_VENDOR_FOODPRICES (
-    VENDORID varchar(255) NOT NULL,
-    DESCRIPTION varchar(255) NULL,
-    BaseFoodCategoryId varchar(255) NULL,
-    DISTRIBUTIONITEMID int NULL,
-    VENDORQTYPRICE decimal(18,2) NULL,
-    VENDORPRICE decimal(18,2) NULL,
-    CURRENTPRICE varchar(255) NULL,
-    AVERAGEQTYPRICE decimal(18,2) NULL,
-    AVERAGEPRICE decimal(18,2) NULL,
-    MAXPRICE decimal(18,2) NULL,
-    FOODBASKET varchar(1) NULL,
-    FOODBASKETQTY int NULL,
-    INCLUDEINAVG varchar(1) NULL,
-    Active varchar(1) NULL,
-    LastUpdatedDate datetime NULL,
-    PRICELISTDATE datetime NULL,
-    USERID varchar(20) NULL,
-    PRIMARY KEY (VENDORID)
-);
+-- V_VENDOR_FOODPRICES: the prices of the vendors' price lists (VENDORPRICE, VENDORPRICELIST), one row an item of a list, with
+-- the item's description, category and active flag, and the food basket of the vendor's peer group (its average and
+-- maximum price, quantity and price survey order, V_FOODBASKETITEMS) (Mapping/VendorFoodPriceListItemMapping.vb,
+-- Mapping/VendorPriceListItemMapping.vb: the Food Pricing tab of 036 VendorFolder).
+CREATE VIEW V_VENDOR_FOODPRICES AS
+SELECT p.VENDORID, f.DESCRIPTION, f.BASEFOODCATEGORYID AS BaseFoodCategoryId, p.DISTRIBUTIONITEMID, p.VENDORPRICE AS VENDORQTYPRICE,
+       p.VENDORPRICE, p.CURRENTPRICE, b.AVERAGEPRICE AS AVERAGEQTYPRICE, b.AVERAGEPRICE, b.MAXPRICE, COALESCE(b.FOODBASKET, 'N') AS FOODBASKET,
+       b.QUANTITY AS FOODBASKETQTY, p.INCLUDEINAVG, f.ACTIVE AS Active, COALESCE(l.MODIFYDTTM, l.CREATEDTTM) AS LastUpdatedDate,
+       p.PRICELISTDATE, l.USERID, COALESCE(b.PriceSurveySortValue, 0) AS PriceSurveySortValue
+FROM VENDORPRICE p
+JOIN VENDORPRICELIST l ON l.VENDORID = p.VENDORID AND l.PRICELISTDATE = p.PRICELISTDATE
+JOIN FOODDISTRIBUTIONITEM f ON f.DISTRIBUTIONITEMID = p.DISTRIBUTIONITEMID
+LEFT JOIN VENDOR v ON v.VENDORID = p.VENDORID
+LEFT JOIN V_FOODBASKETITEMS b ON b.PEERGROUP = v.PEERGROUP AND b.DISTRIBUTIONITEMID = p.DISTRIBUTIONITEMID;
 
 -- V_VENDOR_MONITORING_REPORTITEMS (a view in the product; a table here): Mapping/VendorMonitoringReportListItemMapping.vb
 CREATE TABLE V_VENDOR_MONITORING_REPORTITEMS (

@@ -93,4 +93,17 @@ Public Class VendorListJobTests
         Assert.Equal(24, CInt(mServer.NewHelper().ExecuteScalar("SELECT ClosingTypeID FROM ClosingFollowupActivity WHERE OpeningTypeID = 3")))
     End Sub
 
+    ''' <summary>VF3: a vendor's price list (as the online price survey keeps it) is read with its items' prices.</summary>
+    <Fact>
+    Public Sub AVendorsPriceListIsReadWithItsPrices()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO VENDORPRICELIST (VENDORID, PRICELISTDATE, USERID) VALUES ('000231', '2026-11-02', 'clinic1')")
+        helper.ExecuteNonQuery("INSERT INTO VENDORPRICE (VENDORID, PRICELISTDATE, DISTRIBUTIONITEMID, VENDORPRICE, INCLUDEINAVG, CURRENTPRICE) VALUES ('000231', '2026-11-02', 201, 3.49, 'Y', 'Y')")
+
+        Dim item = New WIC.Vendor.VendorManager().GetVendorPriceLists("000231")(0).VendorSurveyPriceListItems(0)
+
+        Assert.Equal("Milk, 1 gallon", item.Description)
+        Assert.Equal(3.49D, item.VendorPrice)
+    End Sub
+
 End Class
