@@ -5,13 +5,15 @@
 ' EBTBATCHTRANSACTIONLOG), and the EBT processor's data files and logs, which this machine cannot reach: those
 ' operations answer that the processor is not available. The conflict check of the scheduling windows (039 J1-J3)
 ' reads its answer as the Translator's XML even when no conflicting process runs. The bank payment file import of the
-' bank exceptions window (061 frmProcessBankingFile, Fm5) answers its message and message box style.
+' bank exceptions window (061 frmProcessBankingFile, Fm5) answers its message and message box style; the batch file logs
+' of the EBT window are read from the central database.
 
 Imports Ralrivel.PrineTix
 
 Namespace Global.WicServicesStandIn.Operations
 
     Public Class BatchProcessService
+        Inherits WIC.Common.BusinessManagerBase
 
         Private Const ProcessorUnavailable As String = "The EBT processor is not available: its files cannot be read."
 
@@ -32,6 +34,24 @@ Namespace Global.WicServicesStandIn.Operations
             Dim xml As String = Nothing
             Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(CObj(answer), xml)
             Return xml
+        End Function
+
+        ''' <summary>The logs of a batch file type begun in the dates given (EBTBATCHTRANSACTIONLOG, which 052
+        ''' QUALATIABatchFileSequenceNumber writes) as the window's dsEBTManageUtil reads them, the outcome as its number.</summary>
+        Public Function GetBatchTransactionData(ByVal batchFileName As String, ByVal startDate As Date, ByVal endDate As Date) As String
+            Dim data As New WIC.Utilities.dsEBTManageUtil()
+            Try
+                Using command As New SqlClient.SqlCommand("SELECT UNIQUEMESSAGEID AS sequencenbr, USERID AS UserID, TRANSACTIONBEGINDATE AS TransBeginDt, TRANSACTIONENDDATE AS TransEndDt, OUTCOMETYPEID AS Outcome " &
+                        "FROM EBTBATCHTRANSACTIONLOG WHERE BATCHTRANSACTIONTYPE = @type AND TRANSACTIONBEGINDATE >= @start AND TRANSACTIONBEGINDATE < @end ORDER BY TRANSACTIONBEGINDATE", CType(DBHelper.DatabaseConnection, SqlClient.SqlConnection)), adapter As New SqlClient.SqlDataAdapter(command)
+                    command.Parameters.AddWithValue("@type", batchFileName)
+                    command.Parameters.AddWithValue("@start", startDate.Date)
+                    command.Parameters.AddWithValue("@end", endDate.Date.AddDays(1))
+                    adapter.Fill(data.Tables("BatchTransLog"))
+                End Using
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return data.GetXml()
         End Function
 
         Public Function GetEBTConnectionInfo() As DataSet
