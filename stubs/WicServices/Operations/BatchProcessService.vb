@@ -96,6 +96,10 @@ Namespace Global.WicServicesStandIn.Operations
             Throw New InvalidOperationException(ProcessorUnavailable)
         End Function
 
+        Public Function PurgeEBTReturnFileServiceLog(ByVal startDate As Date, ByVal endDate As Date) As String
+            Throw New InvalidOperationException(ProcessorUnavailable)
+        End Function
+
         Public Function RecoverBatchFile(ByVal batchTransType As String, ByVal fileDate As Date) As String
             Throw New InvalidOperationException(ProcessorUnavailable)
         End Function
