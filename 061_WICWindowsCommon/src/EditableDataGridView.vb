@@ -1416,6 +1416,34 @@ Public Class EditableDataGridView
     End Sub
 
     ''' <summary>
+    ''' A row the user adds to a bound grid. Under Mono the grid adds it again while it moves to the row it added (on an
+    ''' empty list ending the first, still without the values the UserAddedRow handler gives it), shows no new row below
+    ''' it (a cell of it left ended the row and added yet another) and shows it twice once it is ended: the row is added
+    ''' once and ended with the values the handler gives it, and its second showing, last, is the new row below it.
+    ''' </summary>
+    Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+        If mAddingRow Then Exit Sub
+        mAddingRow = True
+        Try
+            MyBase.OnUserAddedRow(e)
+            Dim editing As FieldInfo = GetType(DataGridView).GetField("new_row_editing", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim list As CurrencyManager = If(Me.DataSource Is Nothing, Nothing, TryCast(Me.BindingContext(Me.DataSource, Me.DataMember), CurrencyManager))
+            If list IsNot Nothing AndAlso editing IsNot Nothing Then
+                list.EndCurrentEdit()
+                If Me.Rows.Count > list.Count Then
+                    editing.SetValue(Me, False)
+                    GetType(DataGridView).GetField("editing_row", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Me, Me.Rows(Me.Rows.Count - 1))
+                End If
+            End If
+        Catch ex As Exception
+            HandleException(ex)
+        Finally
+            mAddingRow = False
+        End Try
+    End Sub
+    Private mAddingRow As Boolean
+
+    ''' <summary>
     ''' Does nothing unless a cell is being edited. A combo editor commits its highlighted item
     ''' through CommitCurrentIndex instead of EndEdit; any other editor ends the edit.
     ''' </summary>
