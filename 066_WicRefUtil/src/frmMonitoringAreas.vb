@@ -39,7 +39,6 @@ Public Class frmMonitoringAreas
     ''' counts them.
     ''' </summary>
     Private mDeleted As New dsMonitorArea
-    Private mViolationTypes As Dictionary(Of String, String)
 
 #Region "  Form   "
 
@@ -73,7 +72,6 @@ Public Class frmMonitoringAreas
 
         Dim vt As dsViolationTypes = Instance.VendorServicesAgent.GetViolationTypes
         Dim tempDic As Dictionary(Of String, String) = vt.GetViolationTypeDictionary
-        mViolationTypes = tempDic
         Dim column As DataGridViewComboBoxColumn = CType(dgv.Columns(dgvCols.ViolationType), DataGridViewComboBoxColumn)
         ' The combo binds to the dictionary's KeyValuePair items: the Key is stored in the cell
         ' and the Value is shown.
@@ -654,23 +652,6 @@ Public Class frmMonitoringAreas
             RemoveHandler editBox.KeyPress, AddressOf txtEdit_Keypress
             AddHandler editBox.KeyPress, AddressOf txtEdit_Keypress
         End If
-    End Sub
-
-    ''' <summary>
-    ''' The violation type column shows each type's description and keeps the type's id for a description chosen (Mono's
-    ''' combo column keeps the text chosen and looks no item up by its ValueMember).
-    ''' </summary>
-    Private Sub dgv_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles dgv.CellFormatting
-        If e.RowIndex < 0 OrElse dgv.Columns(e.ColumnIndex).Name <> dgvCols.ViolationType OrElse mViolationTypes Is Nothing OrElse Not mViolationTypes.ContainsKey(e.Value & "") Then Exit Sub
-        e.Value = mViolationTypes(e.Value & "")
-        e.FormattingApplied = True
-    End Sub
-    Private Sub dgv_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgv.CellValueChanged
-        If e.RowIndex < 0 OrElse dgv.Columns(e.ColumnIndex).Name <> dgvCols.ViolationType OrElse mViolationTypes Is Nothing Then Exit Sub
-        Dim chosen As String = dgv(e.ColumnIndex, e.RowIndex).Value & ""
-        For Each item As KeyValuePair(Of String, String) In mViolationTypes
-            If item.Key <> "" AndAlso item.Value = chosen Then dgv(e.ColumnIndex, e.RowIndex).Value = item.Key
-        Next
     End Sub
 
     Private Sub txtEdit_Keypress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)

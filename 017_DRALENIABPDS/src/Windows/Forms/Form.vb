@@ -876,6 +876,8 @@ Public Class Form
         ElseIf TypeOf ctl Is DataGridView Then
             AddHandler DirectCast(ctl, DataGridView).CellPainting, AddressOf CheckBoxCellPainting
             AddHandler DirectCast(ctl, DataGridView).CellContentClick, AddressOf CheckBoxCellContentClick
+            AddHandler DirectCast(ctl, DataGridView).CellFormatting, AddressOf ComboBoxCellFormatting
+            AddHandler DirectCast(ctl, DataGridView).CellValueChanged, AddressOf ComboBoxCellValueChanged
         End If
 
         For Each child As Control In ctl.Controls
@@ -907,6 +909,35 @@ Public Class Form
         If column Is Nothing OrElse grid(e.ColumnIndex, e.RowIndex).ReadOnly Then Exit Sub
         grid.CancelEdit()
         grid(e.ColumnIndex, e.RowIndex).Value = If(Object.Equals(grid(e.ColumnIndex, e.RowIndex).Value, column.TrueValue), column.FalseValue, column.TrueValue)
+    End Sub
+
+    ''' <summary>
+    ''' A combo box column listing items by its DisplayMember and keeping their ValueMember: Mono's combo box cell shows
+    ''' the value kept (an id) and keeps the text chosen, so the cell shows the text of its value's item and a text
+    ''' chosen is kept as its item's value. The member of the column's item whose other member is the value given.
+    ''' </summary>
+    Private Function ComboBoxItemMember(ByVal grid As DataGridView, ByVal columnIndex As Integer, ByVal value As Object, ByVal member As String, ByVal otherMember As String) As Object
+        Dim column As DataGridViewComboBoxColumn = TryCast(If(columnIndex < 0, Nothing, grid.Columns(columnIndex)), DataGridViewComboBoxColumn)
+        If column Is Nothing OrElse column.DataSource Is Nothing OrElse String.IsNullOrEmpty(column.ValueMember) OrElse String.IsNullOrEmpty(column.DisplayMember) OrElse value Is Nothing OrElse IsDBNull(value) Then Return Nothing
+        For Each item As Object In CType(ListBindingHelper.GetList(column.DataSource), IEnumerable)
+            Dim properties As System.ComponentModel.PropertyDescriptorCollection = System.ComponentModel.TypeDescriptor.GetProperties(item)
+            If CStr(properties(If(otherMember = "Value", column.ValueMember, column.DisplayMember)).GetValue(item) & "") = CStr(value & "") Then Return properties(If(member = "Value", column.ValueMember, column.DisplayMember)).GetValue(item)
+        Next
+        Return Nothing
+    End Function
+    Private Sub ComboBoxCellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+        Dim text As Object = ComboBoxItemMember(DirectCast(sender, DataGridView), e.ColumnIndex, e.Value, "Display", "Value")
+        If e.RowIndex < 0 OrElse text Is Nothing Then Exit Sub
+        e.Value = text
+        e.FormattingApplied = True
+    End Sub
+    Private Sub ComboBoxCellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+        If e.RowIndex < 0 Then Exit Sub
+        Dim grid As DataGridView = DirectCast(sender, DataGridView)
+        Dim chosen As Object = grid(e.ColumnIndex, e.RowIndex).Value
+        If ComboBoxItemMember(grid, e.ColumnIndex, chosen, "Value", "Value") IsNot Nothing Then Exit Sub
+        Dim value As Object = ComboBoxItemMember(grid, e.ColumnIndex, chosen, "Value", "Display")
+        If value IsNot Nothing Then grid(e.ColumnIndex, e.RowIndex).Value = value
     End Sub
 
     ''' <summary>
