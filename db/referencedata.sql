@@ -1203,6 +1203,7 @@ INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('CardHistSOAPAction', 'CardH
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('ResetPinSOAPAction', 'ResetBadPinCount');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('BenefitHistorySOAPAction', 'BenefitHistory');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('RedemptionHistorySOAPAction', 'RedemptionHistory');
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('AcctBalSOAPAction', 'AccountBalance');
 
 -- REFERENCEDICTIONARY EVENTTYPE: the types of a vendor's events and follow-up activities, one numbering (059
 -- EventsTypeEnum, FollowupActivitiesTypeEnum; 036 frmEvents and frmFollowupActivities offer them, the Event Log shows

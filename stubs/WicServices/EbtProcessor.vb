@@ -8,9 +8,9 @@
 ' a card history (3100) with the cards given (created 0003, replacing an earlier 0503; the latest active, status 01,
 ' the earlier 02). It logs each account set-up and bad PIN count reset of a household (its transaction code, date, time
 ' and return code) and answers a benefit history (3300) with the household's logged transactions between the dates
-' asked for, a redemption history (3400) with the redemptions it has seen (none: no store redeems through it). For any
-' other message (benefits, balances) it is not available: HTTP 503 without an answer, which 052 QUALATIATransaction
-' takes as no answer from the processor.
+' asked for, a redemption history (3400) with the redemptions it has seen and an account balance (3200) with the
+' benefits it holds (none: it takes no benefits and no store redeems through it). For any other message (benefits) it
+' is not available: HTTP 503 without an answer, which 052 QUALATIATransaction takes as no answer from the processor.
 
 
 Namespace Global.WicServicesStandIn
@@ -42,7 +42,7 @@ Namespace Global.WicServicesStandIn
                         Dim household As String = HouseholdOf(Field(request, "CARD_NUMBER").InnerText.Trim())
                         Field(request, "RETURN_CODE").InnerText = If(household Is Nothing, "DT74", "0000")
                         If household IsNot Nothing Then Log(household, request)
-                    Case "WIC_BEN_HIST_REQUEST", "REDEMPTION_HISTORY_REQUEST" : request = History(request)
+                    Case "WIC_BEN_HIST_REQUEST", "REDEMPTION_HISTORY_REQUEST", "WIC_ACCT_BAL_REQUEST" : request = History(request)
                     Case Else : Throw New NotSupportedException("The EBT processor stand-in does not answer " & request.LocalName & ".")
                 End Select
             End SyncLock
@@ -105,7 +105,7 @@ Namespace Global.WicServicesStandIn
             Return reply
         End Function
 
-        ''' <summary>The household's logged transactions between the dates asked for (benefit history); no redemptions.</summary>
+        ''' <summary>The household's logged transactions between the dates asked for (benefit history); no redemptions or balances.</summary>
         Private Shared Function History(ByVal request As XmlElement) As XmlElement
             Dim reply As XmlElement = ReplyOf(request, request.LocalName.Replace("REQUEST", "REPLY"))
             Dim file As String = IO.Path.Combine(Folder, Field(reply, "RECIPIENT_NUMBER").InnerText.Trim() & "_log.txt")

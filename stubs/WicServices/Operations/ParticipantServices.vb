@@ -4,7 +4,7 @@
 ' waiting-list eligibility profiles the reference utility lists (066 frmMaintainWaitingListProfiles); the
 ' household's EBT account as the server keeps it with the EBT processor (062 frmEBTHouseholdDemo, F7): loaded from and
 ' saved to the processor (stand-in: EbtProcessor) through 055's EBTHouseholdAccount messages and 052's
-' QUALATIATransaction (and the cards' history and bad PIN count), the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
+' QUALATIATransaction (and the cards' history, PIN and bad PIN count resets and the account's balance), the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
 ' cardholders in EBTPROXYDATA (055 EBTProxy).
 
 Namespace Global.WicServicesStandIn.Operations
@@ -57,14 +57,25 @@ Namespace Global.WicServicesStandIn.Operations
             Dim account As New WIC.Participant.EBTHouseholdAccount(data, "")
             Dim info As Ralrivel.PrineTix.QUALATIAConnectionInfo = ConnectionInfo()
             For Each kind As WIC.Common.Utilities.EBTHouseholdAccountActionCode In {WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, WIC.Common.Utilities.EBTHouseholdAccountActionCode.Alternate}
-                If account.HasAccountChanges(kind) Then
-                    Dim message As String = account.GetSerializedQUALATIAAccountSetupMessage(kind, info, clinicId, agencyId, isComplianceBuy, False)
-                    account.DeserializeQUALATIAAccountSetupResponse(New Ralrivel.PrineTix.QUALATIATransaction().SendOnlineTransaction(message, "1000", account.UserID, account.GetComputerName(), info.AcctReqSOAPAction, info, account.GetHouseholdID())).CheckForErrors()
-                End If
+                If account.HasAccountChanges(kind) Then SendAccount(account, kind, info, clinicId, agencyId, isComplianceBuy, False)
             Next
             account.SavePrimaryAlternateCardholderIDs()
             Return String.Empty
         End Function
+
+        ''' <summary>Resets the PIN of the household's primary card at the EBT processor (its account set-up as a PIN reset).</summary>
+        Public Function EBTResetPin(ByVal dsXML As String, ByVal clinicId As String, ByVal agencyId As String, ByVal isComplianceBuy As Boolean, ByVal isPinReset As Boolean) As String
+            Dim data As New WIC.Participant.dsEBTHouseholdAccount()
+            data.ReadXml(New StringReader(dsXML))
+            SendAccount(New WIC.Participant.EBTHouseholdAccount(data, ""), WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, ConnectionInfo(), clinicId, agencyId, isComplianceBuy, isPinReset)
+            Return String.Empty
+        End Function
+
+        ''' <summary>Sends a cardholder's account to the EBT processor (account set-up, 1000).</summary>
+        Private Shared Sub SendAccount(ByVal account As WIC.Participant.EBTHouseholdAccount, ByVal kind As WIC.Common.Utilities.EBTHouseholdAccountActionCode, ByVal info As Ralrivel.PrineTix.QUALATIAConnectionInfo, ByVal clinicId As String, ByVal agencyId As String, ByVal isComplianceBuy As Boolean, ByVal isPinReset As Boolean)
+            Dim message As String = account.GetSerializedQUALATIAAccountSetupMessage(kind, info, clinicId, agencyId, isComplianceBuy, isPinReset)
+            account.DeserializeQUALATIAAccountSetupResponse(New Ralrivel.PrineTix.QUALATIATransaction().SendOnlineTransaction(message, "1000", account.UserID, account.GetComputerName(), info.AcctReqSOAPAction, info, account.GetHouseholdID())).CheckForErrors()
+        End Sub
 
         ''' <summary>The cards the EBT processor gave the household's primary (and alternate) cardholder (card history, 3100).</summary>
         Public Function GetEBTCardHistory(ByVal UserID As String, ByVal ComputerName As String, ByVal HouseHoldID As String, ByVal GetAlternateCards As Boolean, ByVal clinicId As String, ByVal agencyId As String) As DataSet
@@ -78,6 +89,20 @@ Namespace Global.WicServicesStandIn.Operations
                 Loop Until history.RowInfo.CONTINUATION_IND = "0"
             Next
             Return history.CardHistoryDataset
+        End Function
+
+        ''' <summary>The household's remaining EBT benefits as the processor holds them (account balance, 3200), page by page.</summary>
+        Public Function LoadEBTAccountBalance(ByVal householdID As String, ByVal issuanceNumber As String, ByVal catSubcat As String, ByVal availQuantity As String, ByVal stateWicID As String, ByVal computerName As String, ByVal HouseholdChangeId As String, ByVal householdStateWicIdCollection As String, ByVal MinimalLoad As Boolean, ByVal clinicId As String, ByVal agencyId As String) As String
+            Dim balance As New WIC.Participant.EBTAccountBalance(New WIC.Participant.dsEBTAccountBalance(), computerName)
+            Dim info As Ralrivel.PrineTix.QUALATIAConnectionInfo = ConnectionInfo()
+            Dim nextRow As String = ""
+            Do
+                Dim message As String = balance.GetSerializedQUALATIAAccountBalanceMessage(info, householdID, issuanceNumber, catSubcat, availQuantity, If(nextRow = "", "0", "1"), nextRow, "050", clinicId, agencyId, computerName)
+                nextRow = balance.DeserializeQUALATIAAccountBalanceMessage(New Ralrivel.PrineTix.QUALATIATransaction().SendOnlineTransaction(message, "3200", balance.UserID, computerName, info.AcctBalSOAPAction, info, householdID))
+            Loop Until nextRow = ""
+            Dim xml As String = Nothing
+            Call New WIC.Common.DataSetTranslator().WriteXMLResponse(balance.DataSet, xml, "", "")
+            Return xml
         End Function
 
         ''' <summary>Resets the count of bad PINs entered with a card at the EBT processor (3500).</summary>
