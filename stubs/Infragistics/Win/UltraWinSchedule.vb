@@ -832,6 +832,8 @@ Namespace Infragistics.Win.UltraWinSchedule
                 If Not mReadOnly AndAlso Enabled Then ShowMonth()
                 Return
             End If
+            ' A click in the box starts a new date: the one typed before it is taken first.
+            TakeTyped()
             MyBase.OnMouseDown(e)
         End Sub
 
