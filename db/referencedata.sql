@@ -631,7 +631,7 @@ INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('BatchIs
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('DirectShipPrintOrder', 'N', 'Direct shipments print no order');
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('DirectShipPrintReceipt', 'N', 'Direct shipments print no receipt');
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('DD_EnableInternalInventory', 'Y', 'Direct distribution keeps its own inventory');
-INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('DD_EnableQuickBooks', 'N', 'No point-of-sale program');
+INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('DD_EnableQuickBooks', 'Y', 'Point-of-sale program (not installed here: the counter goes on without it)');
 INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('EnableNewDirectDistribution', 'N', 'The older direct distribution is used');
 
 -- STATEBUSINESSRULES, vendors (036, 040, 059, 064): ids, stamps, sanctions, pricing, high-risk thresholds.
