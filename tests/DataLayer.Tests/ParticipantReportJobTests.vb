@@ -1,7 +1,8 @@
 ''' <summary>
 ''' P8 report picks of the Participant List over the report queries shipped in db/: Certification Due
 ''' (GetCertificationDue), Delayed Blood Work (V_DelayedBloodWorkListItems), Kept vs. Missed Appointments and Average
-''' Participants per Formula Type (the query texts of their views), Participant High Risk (uspGetHighRiskParticipants).
+''' Participants per Formula Type (the query texts of their views), Participant High Risk (uspGetHighRiskParticipants),
+''' Peer Counselor Contact Pending - Breastfeeding and Frequency - Prenatal (GetPCContactPendingBf, GetPCContactFreqPn).
 ''' </summary>
 Public Class ParticipantReportJobTests
     Inherits ClinicJobTestBase
@@ -66,6 +67,41 @@ Public Class ParticipantReportJobTests
         Exec("INSERT INTO APPOINTMENT (APPOINTMENTID, AGENCYID, SERVICESITEID, APPOINTMENTDATE, APPOINTMENTTIME, APPOINTMENTTYPEID, STATEWICID) VALUES (59, '010', '011', '{0:yyyy-MM-dd}', '0900', 1, '20000059')", Today.AddDays(3))
         Dim items = New WIC.Participant.ParticipantManager().GetHighRiskParticipants("010", "011", Today.Month, Today.Year, StateOfficeReportEnum.Clinic).Cast(Of WIC.Participant.ParticipantHighRiskListItem)()
         Assert.Equal({"20000059:Y"}, items.Select(Function(i) i.StateWicID & ":" & i.WithAppointment))
+    End Sub
+
+    <Fact>
+    Public Sub PeerCounselorContactReportsListTheUncontactedMotherAndCountThePregnancyMonths()
+        AddHousehold("10000061")
+        AddMember("20000061", "10000061", "Mae", Today.AddYears(-25), "B")
+        AddMember("20000062", "10000061", "Nia", Today.AddYears(-26), "B")
+        AddMember("20000063", "10000061", "Ola", Today.AddYears(-27), "P")
+        Exec("INSERT INTO BFCOUNSELOR (BFCOUNSELORID, LASTNAME, FIRSTNAME) VALUES (61, 'Park', 'Rae')")
+        For Each wicId In {"20000061", "20000062"}
+            Exec("INSERT INTO POSTPARTUM (POSTPARTUMID, STATEWICID, ACTDELIVDATE) VALUES ({0}, '{1}', '{2:yyyy-MM-dd}')", CInt(wicId) Mod 1000, wicId, Today.AddDays(-20))
+        Next
+        Exec("INSERT INTO PREGNANCY (PREGNANCYID, STATEWICID, PREGRCDDATE, EXPDELIVDATE) VALUES (63, '20000063', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}')", Today.AddDays(-100), Today.AddDays(60))
+        Dim contacts = {("20000061", -30), ("20000062", -5), ("20000063", -40), ("20000063", -1)}
+        For i = 0 To contacts.Length - 1
+            Exec("INSERT INTO BFCOUNSELORCONTACT (BFCOUNSELORCONTACTID, STATEWICID, CONTACTDATE, BFCOUNSELORID, REFERRED) VALUES ({0}, '{1}', '{2:yyyy-MM-dd}', 61, 'N')", 61 + i, contacts(i).Item1, Today.AddDays(contacts(i).Item2))
+        Next
+        Dim pending As New WIC.Breastfeeding.dsPCContactPending
+        WIC.ServiceAgents.Instance.SystemServicesAgent.GetSprocDataSet(pending, "dbo.GetPCContactPendingBf", {
+            New String() {"@startDate", CStr(SqlDbType.Date), "", "2026-01-01"},
+            New String() {"@expireDate", CStr(SqlDbType.Date), "", Today.AddDays(1).ToString("yyyy-MM-dd")},
+            New String() {"@granteeId", CStr(SqlDbType.Int), "", "0"},
+            New String() {"@agencyId", CStr(SqlDbType.VarChar), "3", "010"},
+            New String() {"@clinicKeyList", CStr(SqlDbType.VarChar), "8000", "010011"},
+            New String() {"@hasNoContacts", CStr(SqlDbType.Bit), "", "True"}})
+        Assert.Equal({"20000061"}, pending.Topic.Select(Function(r) r.StateWicId).Where(Function(id) id.StartsWith("2000006")))
+        Dim freq As New WIC.Breastfeeding.dsPCContactFreqPn
+        WIC.ServiceAgents.Instance.SystemServicesAgent.GetSprocDataSet(freq, "dbo.GetPCContactFreqPn", {
+            New String() {"@startDate", CStr(SqlDbType.Date), "", Today.ToString("yyyy-MM-dd")},
+            New String() {"@expireDate", CStr(SqlDbType.Date), "", Today.AddDays(90).ToString("yyyy-MM-dd")},
+            New String() {"@granteeId", CStr(SqlDbType.Int), "", "0"},
+            New String() {"@agencyId", CStr(SqlDbType.VarChar), "3", "010"},
+            New String() {"@clinicIdList", CStr(SqlDbType.VarChar), "8000", "011"}})
+        Dim row = freq.Pregnancy.Single(Function(r) r.StateWicId = "20000063")
+        Assert.Equal("1:1:2", row.ContactsM6 & ":" & row.ContactsM8 & ":" & row.ContactsTotal)
     End Sub
 
 End Class
