@@ -1,0 +1,25 @@
+-- BFDurationIsBF: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- The Breastfeeding Duration - Currently Breastfed report (062 BfDurationIsBfInvoker, into dsBFDurationIsBF's Member
+-- table): each infant or child member of the selected clinics whose breastfeeding was recorded (CHILD
+-- BFINFORMATIONDATE) from @startDate up to (not including) @expireDate and who was breastfed then, with the member's
+-- grantee, race and ethnicity and the days breastfed from the start of breastfeeding (or birth) to that record.
+-- @clinicKeyList: agency id and clinic id (three characters each, space-padded) run together, joined with commas.
+-- Parameters: @startDate date, @expireDate date, @granteeId int, @agencyId varchar(3), @clinicKeyList varchar(8000)
+SET NOCOUNT ON;
+SELECT IFNULL(g.GRANTEEID, 0) AS GranteeId, g.NAME AS GranteeName, a.AGENCYID AS AgencyId, a.NAME AS AgencyName,
+       s.SERVICESITEID AS ClinicId, s.SERVICESITENAME AS ClinicName, m.STATEWICID AS StateWicId,
+       r.ETHNICITYCD AS EthnicityCd, r.ETHNICITYDESCRIPTION AS EthnicityDesc, m.RACEETHNICITY AS RaceEthnicityCd,
+       r.RACEDESCRIPTION AS RaceEthnicityDesc,
+       CAST(julianday(c.BFINFORMATIONDATE) - julianday(IFNULL(c.BREASTFEEDINGBEGAN, m.DATEOFBIRTH)) AS INTEGER) AS BFDays,
+       c.EVERBREASTFED AS BFEver, c.CURRENTLYBREASTFED AS BFCurrent, c.AMOUNTBREASTFEEDING AS BFAmountCd
+FROM MEMBER m
+JOIN CHILD c ON c.STATEWICID = m.STATEWICID
+JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+JOIN SERVICESITE s ON s.AGENCYID = m.AGENCYID AND s.SERVICESITEID = m.SERVICESITEID
+LEFT JOIN GRANTEECLINIC gc ON gc.AGENCYID = m.AGENCYID
+LEFT JOIN GRANTEE g ON g.GRANTEEID = gc.GRANTEEID
+LEFT JOIN RACEETHNICITY r ON r.WICRACEETHNICITYCD = m.RACEETHNICITY
+WHERE ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%'
+  AND m.WICSTATUS IN ('I', 'C') AND c.CURRENTLYBREASTFED = 'Y'
+  AND c.BFINFORMATIONDATE >= @startDate AND c.BFINFORMATIONDATE < @expireDate
+ORDER BY a.AGENCYID, s.SERVICESITEID, m.STATEWICID;
