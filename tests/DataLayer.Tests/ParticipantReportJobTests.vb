@@ -1,7 +1,8 @@
 ''' <summary>
 ''' P8 report picks of the Participant List over the report queries shipped in db/: Certification Due
 ''' (GetCertificationDue), Delayed Blood Work (V_DelayedBloodWorkListItems), Kept vs. Missed Appointments and Average
-''' Participants per Formula Type (the query texts of their views), Participant High Risk (uspGetHighRiskParticipants),
+''' Participants per Formula Type (the query texts of their views), Participant High Risk (uspGetHighRiskParticipants) and
+''' its state summary (V_PARTICIPANT_HIGHRISK's SQLTEXT2),
 ''' Peer Counselor Contact Pending - Breastfeeding and Frequency - Prenatal (GetPCContactPendingBf, GetPCContactFreqPn).
 ''' </summary>
 Public Class ParticipantReportJobTests
@@ -60,13 +61,15 @@ Public Class ParticipantReportJobTests
     End Sub
 
     <Fact>
-    Public Sub HighRiskListsTheNewHighRiskParticipantWithHerNextAppointment()
+    Public Sub HighRiskListsTheNewHighRiskParticipantWithHerNextAppointmentAndTheStateSummaryCountsHer()
         AddHousehold("10000059")
         AddMember("20000059", "10000059", "Lu", Today.AddYears(-30), "P", 59, Today.AddMonths(6))
         Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, HIGHRISK, AGENCYID, SERVICESITEID) VALUES (59, '20000059', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', 'Y', '010', '011')", Today, Today.AddMonths(6))
         Exec("INSERT INTO APPOINTMENT (APPOINTMENTID, AGENCYID, SERVICESITEID, APPOINTMENTDATE, APPOINTMENTTIME, APPOINTMENTTYPEID, STATEWICID) VALUES (59, '010', '011', '{0:yyyy-MM-dd}', '0900', 1, '20000059')", Today.AddDays(3))
         Dim items = New WIC.Participant.ParticipantManager().GetHighRiskParticipants("010", "011", Today.Month, Today.Year, StateOfficeReportEnum.Clinic).Cast(Of WIC.Participant.ParticipantHighRiskListItem)()
         Assert.Equal({"20000059:Y"}, items.Select(Function(i) i.StateWicID & ":" & i.WithAppointment))
+        Dim summary = New WIC.Participant.ParticipantManager().GetHighRiskParticipantsSummary("", "011", Today.Month, Today.Year, StateOfficeReportEnum.State).Cast(Of WIC.Participant.ParticipantsHighRiskSummaryItem)()
+        Assert.Equal({"011:0:1"}, summary.Select(Function(i) i.ClinicID & ":" & i.ParticipantsWithoutAppointment & ":" & i.ParticipantsWithAppointment))
     End Sub
 
     <Fact>
