@@ -78,7 +78,7 @@ Public Class SystemManager
                     sqlParm2.Value = CLng(sqlParm(3))
                 Case SqlDbType.Bit
                     sqlParm2.Value = CBool(sqlParm(3))
-                Case SqlDbType.Char, SqlDbType.VarChar
+                Case SqlDbType.Char, SqlDbType.VarChar, SqlDbType.NVarChar
                     sqlParm2.Size = CInt(sqlParm(2))
                     sqlParm2.Value = CStr(IIf(sqlParm(3) Is Nothing, String.Empty, sqlParm(3)))
                 Case SqlDbType.Date

@@ -3,7 +3,8 @@
 ''' (GetCertificationDue), Delayed Blood Work (V_DelayedBloodWorkListItems), Kept vs. Missed Appointments and Average
 ''' Participants per Formula Type (the query texts of their views), Participant High Risk (uspGetHighRiskParticipants) and
 ''' its state summary (V_PARTICIPANT_HIGHRISK's SQLTEXT2),
-''' Peer Counselor Contact Pending - Breastfeeding and Frequency - Prenatal (GetPCContactPendingBf, GetPCContactFreqPn).
+''' Peer Counselor Contact Pending - Breastfeeding and Frequency - Prenatal (GetPCContactPendingBf, GetPCContactFreqPn), the
+''' folder's EBT shopping list (GetEbtIssuance, its text parameters sent as NVarChar).
 ''' </summary>
 Public Class ParticipantReportJobTests
     Inherits ClinicJobTestBase
@@ -105,6 +106,21 @@ Public Class ParticipantReportJobTests
             New String() {"@clinicIdList", CStr(SqlDbType.VarChar), "8000", "011"}})
         Dim row = freq.Pregnancy.Single(Function(r) r.StateWicId = "20000063")
         Assert.Equal("1:1:2", row.ContactsM6 & ":" & row.ContactsM8 & ":" & row.ContactsTotal)
+    End Sub
+
+    <Fact>
+    Public Sub EbtShoppingListSumsTheHouseholdsCurrentBenefitsByCategory()
+        AddHousehold("10000071")
+        AddMember("20000071", "10000071", "Vi", Today.AddYears(-25), "B")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE, FIRSTUSEDATE, LASTUSEDATE) VALUES (71, '20000071', '010', '011', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}')", Today, Today.AddDays(20))
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID) VALUES (71, 71)")
+        Exec("INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY) VALUES (71, 201, 2)")
+        Exec("INSERT INTO EBTISSUANCECROSSREF (EBTISSUANCENBR, FOODINSTRUMENTSETID) VALUES (71, 71)")
+        Dim ds As New WIC.FoodInstruments.dsEBTIssuance
+        WIC.ServiceAgents.Instance.SystemServicesAgent.GetSprocDataSet(ds, "GetEbtIssuance", {
+            New String() {"@participantHouseholdId", CStr(SqlDbType.NVarChar), "20", "10000071"},
+            New String() {"@participantWicId", CStr(SqlDbType.NVarChar), "20", ""}})
+        Assert.Equal({"20000071:2"}, ds.Aggregated.Select(Function(r) r.StateWICID & ":" & r.Qty))
     End Sub
 
 End Class
