@@ -1,7 +1,10 @@
 ''' <summary>
 ''' P8 report picks of the Participant List over the report queries shipped in db/: Certification Due
 ''' (GetCertificationDue), Delayed Blood Work (V_DelayedBloodWorkListItems), Kept vs. Missed Appointments and Average
-''' Participants per Formula Type (the query texts of their views), Participant High Risk (uspGetHighRiskParticipants).
+''' Participants per Formula Type (the query texts of their views), Participant High Risk (uspGetHighRiskParticipants) and
+''' its state summary (V_PARTICIPANT_HIGHRISK's SQLTEXT2),
+''' Peer Counselor Contact Pending - Breastfeeding and Frequency - Prenatal (GetPCContactPendingBf, GetPCContactFreqPn), the
+''' folder's EBT shopping list (GetEbtIssuance, its text parameters sent as NVarChar).
 ''' </summary>
 Public Class ParticipantReportJobTests
     Inherits ClinicJobTestBase
@@ -59,13 +62,65 @@ Public Class ParticipantReportJobTests
     End Sub
 
     <Fact>
-    Public Sub HighRiskListsTheNewHighRiskParticipantWithHerNextAppointment()
+    Public Sub HighRiskListsTheNewHighRiskParticipantWithHerNextAppointmentAndTheStateSummaryCountsHer()
         AddHousehold("10000059")
         AddMember("20000059", "10000059", "Lu", Today.AddYears(-30), "P", 59, Today.AddMonths(6))
         Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, HIGHRISK, AGENCYID, SERVICESITEID) VALUES (59, '20000059', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', 'Y', '010', '011')", Today, Today.AddMonths(6))
         Exec("INSERT INTO APPOINTMENT (APPOINTMENTID, AGENCYID, SERVICESITEID, APPOINTMENTDATE, APPOINTMENTTIME, APPOINTMENTTYPEID, STATEWICID) VALUES (59, '010', '011', '{0:yyyy-MM-dd}', '0900', 1, '20000059')", Today.AddDays(3))
         Dim items = New WIC.Participant.ParticipantManager().GetHighRiskParticipants("010", "011", Today.Month, Today.Year, StateOfficeReportEnum.Clinic).Cast(Of WIC.Participant.ParticipantHighRiskListItem)()
         Assert.Equal({"20000059:Y"}, items.Select(Function(i) i.StateWicID & ":" & i.WithAppointment))
+        Dim summary = New WIC.Participant.ParticipantManager().GetHighRiskParticipantsSummary("", "011", Today.Month, Today.Year, StateOfficeReportEnum.State).Cast(Of WIC.Participant.ParticipantsHighRiskSummaryItem)()
+        Assert.Equal({"011:0:1"}, summary.Select(Function(i) i.ClinicID & ":" & i.ParticipantsWithoutAppointment & ":" & i.ParticipantsWithAppointment))
+    End Sub
+
+    <Fact>
+    Public Sub PeerCounselorContactReportsListTheUncontactedMotherAndCountThePregnancyMonths()
+        AddHousehold("10000061")
+        AddMember("20000061", "10000061", "Mae", Today.AddYears(-25), "B")
+        AddMember("20000062", "10000061", "Nia", Today.AddYears(-26), "B")
+        AddMember("20000063", "10000061", "Ola", Today.AddYears(-27), "P")
+        Exec("INSERT INTO BFCOUNSELOR (BFCOUNSELORID, LASTNAME, FIRSTNAME) VALUES (61, 'Park', 'Rae')")
+        For Each wicId In {"20000061", "20000062"}
+            Exec("INSERT INTO POSTPARTUM (POSTPARTUMID, STATEWICID, ACTDELIVDATE) VALUES ({0}, '{1}', '{2:yyyy-MM-dd}')", CInt(wicId) Mod 1000, wicId, Today.AddDays(-20))
+        Next
+        Exec("INSERT INTO PREGNANCY (PREGNANCYID, STATEWICID, PREGRCDDATE, EXPDELIVDATE) VALUES (63, '20000063', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}')", Today.AddDays(-100), Today.AddDays(60))
+        Dim contacts = {("20000061", -30), ("20000062", -5), ("20000063", -40), ("20000063", -1)}
+        For i = 0 To contacts.Length - 1
+            Exec("INSERT INTO BFCOUNSELORCONTACT (BFCOUNSELORCONTACTID, STATEWICID, CONTACTDATE, BFCOUNSELORID, REFERRED) VALUES ({0}, '{1}', '{2:yyyy-MM-dd}', 61, 'N')", 61 + i, contacts(i).Item1, Today.AddDays(contacts(i).Item2))
+        Next
+        Dim pending As New WIC.Breastfeeding.dsPCContactPending
+        WIC.ServiceAgents.Instance.SystemServicesAgent.GetSprocDataSet(pending, "dbo.GetPCContactPendingBf", {
+            New String() {"@startDate", CStr(SqlDbType.Date), "", "2026-01-01"},
+            New String() {"@expireDate", CStr(SqlDbType.Date), "", Today.AddDays(1).ToString("yyyy-MM-dd")},
+            New String() {"@granteeId", CStr(SqlDbType.Int), "", "0"},
+            New String() {"@agencyId", CStr(SqlDbType.VarChar), "3", "010"},
+            New String() {"@clinicKeyList", CStr(SqlDbType.VarChar), "8000", "010011"},
+            New String() {"@hasNoContacts", CStr(SqlDbType.Bit), "", "True"}})
+        Assert.Equal({"20000061"}, pending.Topic.Select(Function(r) r.StateWicId).Where(Function(id) id.StartsWith("2000006")))
+        Dim freq As New WIC.Breastfeeding.dsPCContactFreqPn
+        WIC.ServiceAgents.Instance.SystemServicesAgent.GetSprocDataSet(freq, "dbo.GetPCContactFreqPn", {
+            New String() {"@startDate", CStr(SqlDbType.Date), "", Today.ToString("yyyy-MM-dd")},
+            New String() {"@expireDate", CStr(SqlDbType.Date), "", Today.AddDays(90).ToString("yyyy-MM-dd")},
+            New String() {"@granteeId", CStr(SqlDbType.Int), "", "0"},
+            New String() {"@agencyId", CStr(SqlDbType.VarChar), "3", "010"},
+            New String() {"@clinicIdList", CStr(SqlDbType.VarChar), "8000", "011"}})
+        Dim row = freq.Pregnancy.Single(Function(r) r.StateWicId = "20000063")
+        Assert.Equal("1:1:2", row.ContactsM6 & ":" & row.ContactsM8 & ":" & row.ContactsTotal)
+    End Sub
+
+    <Fact>
+    Public Sub EbtShoppingListSumsTheHouseholdsCurrentBenefitsByCategory()
+        AddHousehold("10000071")
+        AddMember("20000071", "10000071", "Vi", Today.AddYears(-25), "B")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE, FIRSTUSEDATE, LASTUSEDATE) VALUES (71, '20000071', '010', '011', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}')", Today, Today.AddDays(20))
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID) VALUES (71, 71)")
+        Exec("INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY) VALUES (71, 201, 2)")
+        Exec("INSERT INTO EBTISSUANCECROSSREF (EBTISSUANCENBR, FOODINSTRUMENTSETID) VALUES (71, 71)")
+        Dim ds As New WIC.FoodInstruments.dsEBTIssuance
+        WIC.ServiceAgents.Instance.SystemServicesAgent.GetSprocDataSet(ds, "GetEbtIssuance", {
+            New String() {"@participantHouseholdId", CStr(SqlDbType.NVarChar), "20", "10000071"},
+            New String() {"@participantWicId", CStr(SqlDbType.NVarChar), "20", ""}})
+        Assert.Equal({"20000071:2"}, ds.Aggregated.Select(Function(r) r.StateWICID & ":" & r.Qty))
     End Sub
 
 End Class
