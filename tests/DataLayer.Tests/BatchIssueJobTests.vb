@@ -90,6 +90,8 @@ Public Class BatchIssueJobTests
         Assert.Equal("10000003", row.HouseHoldId)
         Assert.Equal("P", row.Category)
         Assert.Equal("A", row.Ready)
+        ' The benefit dates come back as the yyyy-MM-dd text the window's table holds (20 characters at most).
+        Assert.Equal(10, row.FDTU1.Length)
     End Sub
 
 End Class
