@@ -3967,6 +3967,7 @@ CREATE TABLE BatchIssueDetail (
     FoodInstrumentSetID int NOT NULL,
     ReceivedDate datetime NULL,
     AddedDttm datetime NULL,
+    MailedAddress varchar(255) NULL,
     CreateUserID varchar(20) NULL,
     CreateDttm datetime NULL,
     ModifyUserID varchar(20) NULL,

@@ -267,6 +267,12 @@ Namespace Global.WicServicesStandIn
             End If
             ' An object the agent sends compressed (ObjectTranslator.toXML(o, True): the interview package) is read back so.
             If isText AndAlso element.InnerText.StartsWith("<BINARYDATA ") Then Return Global.WIC.Common.ObjectTranslator.fromXML(element.InnerText, type)
+            ' A list of texts the agent sends as a GenericListOfString (the batch's households and members) is read as that list.
+            If isText AndAlso type Is GetType(List(Of String)) AndAlso element.InnerText.StartsWith("<") Then
+                Dim texts As New Global.WIC.Common.GenericListOfString()
+                Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(element.InnerText, texts)
+                Return texts.GetList
+            End If
             ' Any other object the agent writes with Translator.toXML (NonWicWomanInfantInfo) is read with its fromXML.
             If isText AndAlso type.IsClass AndAlso element.InnerText.StartsWith("<") Then
                 Dim value As Object = Activator.CreateInstance(type)
