@@ -83,20 +83,6 @@ Partial Public Class frmBatchIssueResolution
         col.DisplayStyle = DataGridViewComboBoxDisplayStyle.[Nothing]
         col.ReadOnly = True
     End Sub
-    ''' <summary>A combo cell shows the text its column's list gives for the stored value, as the .NET Framework's combo
-    ''' cell shows it (Mono's shows the value itself: N, 010, P).</summary>
-    Private Sub DGV_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting
-        Dim col As DataGridViewComboBoxColumn = TryCast(DGV.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
-        If col Is Nothing OrElse col.DataSource Is Nothing OrElse e.Value Is Nothing Then Return
-        For Each item As Object In CType(col.DataSource, System.Collections.IEnumerable)
-            Dim props As System.ComponentModel.PropertyDescriptorCollection = System.ComponentModel.TypeDescriptor.GetProperties(item)
-            If Object.Equals(props(col.ValueMember).GetValue(item), e.Value) Then
-                e.Value = props(col.DisplayMember).GetValue(item)
-                e.FormattingApplied = True
-                Return
-            End If
-        Next
-    End Sub
     Public Sub LoadReadyInGrid()
         Dim col As DataGridViewComboBoxColumn
         Dim Items As New Dictionary(Of String, String)
