@@ -19,7 +19,7 @@ fi
 
 # The workstation's settings, as shipped: offline, the local database on the stand-in.
 cp config/SessionSettings.xml config/LocalDB bin/
-mkdir -p bin/LocalData
+mkdir -p bin/LocalData bin/LetterArchive
 # A new session: the shared memory cache of an earlier one whose programs were killed (stubs/Win32) goes.
 rm -f /dev/shm/wic-* 2>/dev/null || true
 export MONO_IOMAP=all

@@ -1194,6 +1194,9 @@ INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, INBOUNDFOLDER, INB
 -- QUALATIAConnectionInfo updates these rows): the folder the EBT batch files are received in (system JPMTRANSSPIRITFTP),
 -- their archive folder, the minutes between checks for return files and the days back reconciled.
 INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, INBOUNDFOLDER) VALUES ('EBT', 'JPMTRANSSPIRITFTP', 'localhost', 'EBT/Receive');
+-- The folder the batch issue's label data files are archived in (030 BatchIssuePrinter.PrintLabels: process BatchIssue,
+-- system LetterArchive), below the programs' folder; start.sh makes it.
+INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, OUTBOUNDFOLDER) VALUES ('BatchIssue', 'LetterArchive', 'localhost', 'LetterArchive');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('FileArchivePath', 'EBT/Archive');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('QUALATIAReturnFileServiceInterval', '15');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('EBTReconciliationDaysBack', '30');

@@ -312,7 +312,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     ''' <summary>Mail merge of a document with a comma-separated data file: the first line holds
-    ''' the field names, each later line one record (values may be in double quotes).</summary>
+    ''' the field names, each later line one record (values may be in double quotes and span lines).</summary>
     Public Class MailMerge
 
         Private ReadOnly mDocument As Document
@@ -327,22 +327,18 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Destination() As WdMailMergeDestination = WdMailMergeDestination.wdSendToNewDocument
 
         Public Sub OpenDataSource(ByVal Name As String, Optional ByVal Format As Object = Nothing, Optional ByVal ConfirmConversions As Object = Nothing, Optional ByVal [ReadOnly] As Object = Nothing, Optional ByVal LinkToSource As Object = Nothing, Optional ByVal AddToRecentFiles As Object = Nothing, Optional ByVal PasswordDocument As Object = Nothing, Optional ByVal PasswordTemplate As Object = Nothing, Optional ByVal Revert As Object = Nothing, Optional ByVal WritePasswordDocument As Object = Nothing, Optional ByVal WritePasswordTemplate As Object = Nothing, Optional ByVal Connection As Object = Nothing, Optional ByVal SQLStatement As Object = Nothing, Optional ByVal SQLStatement1 As Object = Nothing, Optional ByVal OpenExclusive As Object = Nothing, Optional ByVal SubType As Object = Nothing)
-            Dim lines = IO.File.ReadAllLines(Name).Where(Function(l) l.Trim().Length > 0).ToList()
-            mFields = If(lines.Count = 0, New List(Of String), SplitLine(lines(0)))
-            mRecords = lines.Skip(1).Select(Function(l) SplitLine(l)).ToList()
-        End Sub
-
-        Private Shared Function SplitLine(ByVal line As String) As List(Of String)
-            Dim values As New List(Of String)
-            Using parser As New FileIO.TextFieldParser(New IO.StringReader(line))
+            ' One parser over the whole file: a quoted value (a mailing address) may hold line breaks.
+            Dim rows As New List(Of List(Of String))
+            Using parser As New FileIO.TextFieldParser(Name)
                 parser.SetDelimiters(",")
                 parser.HasFieldsEnclosedInQuotes = True
-                values.AddRange(parser.ReadFields())
+                While Not parser.EndOfData
+                    rows.Add(parser.ReadFields().ToList())
+                End While
             End Using
-            ' The data files end each line with a comma: the empty last field is no field.
-            If values.Count > 0 AndAlso values(values.Count - 1).Length = 0 AndAlso line.TrimEnd().EndsWith(",") Then values.RemoveAt(values.Count - 1)
-            Return values
-        End Function
+            mFields = If(rows.Count = 0, New List(Of String), rows(0))
+            mRecords = rows.Skip(1).ToList()
+        End Sub
 
         ''' <summary>The text of the document once per record, with each field mark replaced by the
         ''' record's value; records are separated by a form feed (a page break).</summary>
