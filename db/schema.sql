@@ -7295,6 +7295,28 @@ CREATE TABLE V_INELIGIBILITYNOTICE (
     SERVICESITEID varchar(3) NULL
 );
 
+-- v_BatchIssueDetails: 050 FoodInstrumentsManager.GetBatchIssueHistoryDetail (030 frmBatchIssueHistoryDetail, the Batch
+-- Details of the Batch Issue History). A row per benefit the batch issued: its set's member, dates, serial number, void
+-- date and reason (the VOIDREASON dictionary's description), confirmed the set's receipt date or 'Enter' while none is
+-- recorded; and a row per member the batch could not issue to (BatchIssueError): benefit 0, confirmed blank, the error.
+CREATE VIEW v_BatchIssueDetails AS
+SELECT d.BatchIssueID, 0 AS Selected, fi.FOODINSTRUMENTID AS foodinstrumentid, fi.SERIALNO AS SerialNO,
+       IFNULL(strftime('%m/%d/%Y', fi.VOIDEDDATE), '') AS voideddate, IFNULL(r.DESCRIPTION, '') AS voidreason,
+       s.STATEWICID AS statewicid, m.HOUSEHOLDID AS householdid, strftime('%m/%d/%Y', s.FIRSTUSEDATE) AS Firstusedate,
+       strftime('%m/%d/%Y', s.LASTUSEDATE) AS lastusedate, strftime('%m/%d/%Y', s.PRINTEDFDTU) AS printedFDTU,
+       IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, '') AS FullName,
+       IFNULL(strftime('%m/%d/%Y', d.ReceivedDate), 'Enter') AS confirmed, '' AS ErrorTxt, s.FOODINSTRUMENTSETID AS FoodInstrumentSetId
+FROM BatchIssueDetail d
+INNER JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = d.FoodInstrumentSetID
+INNER JOIN FOODINSTRUMENT fi ON fi.FOODINSTRUMENTSETID = s.FOODINSTRUMENTSETID
+LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID
+LEFT JOIN REFERENCEDICTIONARY r ON r.CATEGORY = 'VOIDREASON' AND r.EXTERNALID = fi.VOIDREASON
+UNION ALL
+SELECT e.BatchIssueID, 0, 0, '', '', '', e.StateWicID, m.HOUSEHOLDID, '', '', '', IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, ''),
+       '', e.ErrorTxt, 0
+FROM BatchIssueError e
+LEFT JOIN MEMBER m ON m.STATEWICID = e.StateWicID;
+
 -- V_MEMBER_ADDRESS_INFO: Mapping/MemberAddressInfoListItemMapping.vb (ParticipantManager.GetMemberAddress, the name and
 -- mailing address the missed-appointment letters and address labels print). In the product a view: each member with the
 -- household's mailing address and first telephone.
