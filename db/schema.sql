@@ -4949,24 +4949,17 @@ CREATE TABLE V_FOODINSTRUMENTPRINTS (
     FICount int NULL
 );
 
--- V_FOODINSTRUMENTS_IN_BATCH (a view in the product; a table here): Mapping/FoodInstrumentBatchListItemMapping.vb
-CREATE TABLE V_FOODINSTRUMENTS_IN_BATCH (
-    BatchIssueID int NULL,
-    FoodInstrumentSetId int NULL,
-    FOODINSTRUMENTID int NULL,
-    STATEWICID varchar(8) NULL,
-    HouseholdId varchar(8) NULL,
-    SERIALNO varchar(8) NULL,
-    LASTUSEDATE datetime NULL,
-    ISSUEDDATE datetime NULL,
-    VoidedDate datetime NULL,
-    ReportedStolenDate datetime NULL,
-    ReportedLostDate datetime NULL,
-    PaidDate datetime NULL,
-    DELIVERYSYSTEMTYPE varchar(1) NULL,
-    VOIDREASON varchar(1) NULL,
-    AddedDttm datetime NULL
-);
+-- V_FOODINSTRUMENTS_IN_BATCH: Mapping/FoodInstrumentBatchListItemMapping.vb (050 FoodInstrumentsManager.GetFoodInstrumentsInBatch:
+-- the benefits 030 frmBatchIssueVoid voids and frmBatchIssueOptionsReprint reprints). A row per benefit a batch issued
+-- (BatchIssueDetail's sets), with its member's household and its void, loss, theft and payment dates.
+CREATE VIEW V_FOODINSTRUMENTS_IN_BATCH AS
+SELECT d.BatchIssueID, d.FoodInstrumentSetID AS FoodInstrumentSetId, fi.FOODINSTRUMENTID, s.STATEWICID, m.HOUSEHOLDID AS HouseholdId,
+       fi.SERIALNO, s.LASTUSEDATE, s.ISSUEDDATE, fi.VOIDEDDATE AS VoidedDate, fi.REPORTEDSTOLENDATE AS ReportedStolenDate,
+       fi.REPORTEDLOSTDATE AS ReportedLostDate, fi.PAIDDATE AS PaidDate, fi.DELIVERYSYSTEMTYPE, fi.VOIDREASON, d.AddedDttm
+FROM BatchIssueDetail d
+INNER JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = d.FoodInstrumentSetID
+INNER JOIN FOODINSTRUMENT fi ON fi.FOODINSTRUMENTSETID = s.FOODINSTRUMENTSETID
+LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID;
 
 -- V_FOODINSTRUMENTTYPE_FOODITEMS (a view in the product; a table here): Mapping/FoodInstrumentTypeFoodItemMapping.vb
 CREATE TABLE V_FOODINSTRUMENTTYPE_FOODITEMS (
@@ -7297,11 +7290,11 @@ CREATE TABLE V_INELIGIBILITYNOTICE (
 
 -- v_BatchIssueDetails: 050 FoodInstrumentsManager.GetBatchIssueHistoryDetail (030 frmBatchIssueHistoryDetail, the Batch
 -- Details of the Batch Issue History). A row per benefit the batch issued: its set's member, dates, serial number, void
--- date and reason (the VOIDREASON dictionary's description), confirmed the set's receipt date or 'Enter' while none is
--- recorded; and a row per member the batch could not issue to (BatchIssueError): benefit 0, confirmed blank, the error.
+-- date and reason code, confirmed the set's receipt date or 'Enter' while none is recorded; and a row per member the
+-- batch could not issue to (BatchIssueError): benefit 0, confirmed blank, the error.
 CREATE VIEW v_BatchIssueDetails AS
 SELECT d.BatchIssueID, 0 AS Selected, fi.FOODINSTRUMENTID AS foodinstrumentid, fi.SERIALNO AS SerialNO,
-       IFNULL(strftime('%m/%d/%Y', fi.VOIDEDDATE), '') AS voideddate, IFNULL(r.DESCRIPTION, '') AS voidreason,
+       IFNULL(strftime('%m/%d/%Y', fi.VOIDEDDATE), '') AS voideddate, IFNULL(fi.VOIDREASON, '') AS voidreason,
        s.STATEWICID AS statewicid, m.HOUSEHOLDID AS householdid, strftime('%m/%d/%Y', s.FIRSTUSEDATE) AS Firstusedate,
        strftime('%m/%d/%Y', s.LASTUSEDATE) AS lastusedate, strftime('%m/%d/%Y', s.PRINTEDFDTU) AS printedFDTU,
        IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, '') AS FullName,
@@ -7310,9 +7303,8 @@ FROM BatchIssueDetail d
 INNER JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = d.FoodInstrumentSetID
 INNER JOIN FOODINSTRUMENT fi ON fi.FOODINSTRUMENTSETID = s.FOODINSTRUMENTSETID
 LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID
-LEFT JOIN REFERENCEDICTIONARY r ON r.CATEGORY = 'VOIDREASON' AND r.EXTERNALID = fi.VOIDREASON
 UNION ALL
-SELECT e.BatchIssueID, 0, 0, '', '', '', e.StateWicID, m.HOUSEHOLDID, '', '', '', IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, ''),
+SELECT e.BatchIssueID, 0, 0, '', '', '', e.StateWicID, IFNULL(m.HOUSEHOLDID, ''), '', '', '', IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, ''),
        '', e.ErrorTxt, 0
 FROM BatchIssueError e
 LEFT JOIN MEMBER m ON m.STATEWICID = e.StateWicID;
