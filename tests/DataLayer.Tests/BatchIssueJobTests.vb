@@ -94,4 +94,26 @@ Public Class BatchIssueJobTests
         Assert.Equal(10, row.FDTU1.Length)
     End Sub
 
+    ''' <summary>
+    ''' Batch Details and the void of checked benefits (030 frmBatchIssueHistoryDetail, frmBatchIssueVoid): the benefits a
+    ''' batch issued are found by the batch (GetBatchIssueHistoryDetail, GetFoodInstrumentsInBatch by benefit id).
+    ''' </summary>
+    <Fact>
+    Public Sub ABatchsBenefitsAreListedInItsDetailsAndFoundForTheVoid()
+        AddHousehold("10000004")
+        AddMember("20000004", "10000004", "Dee", Today.AddYears(-30), "P")
+        Dim batch = 9004   ' its details alone: a saved batch header would show in the other test's history
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, FIRSTUSEDATE, LASTUSEDATE) VALUES (9004, '20000004', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}')", Today, Today.AddDays(30))
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO) VALUES (9101, 9004, '90000101')")
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO) VALUES (9102, 9004, '90000102')")
+        Exec("INSERT INTO BatchIssueDetail (BatchIssueID, FoodInstrumentSetID) VALUES ({0}, 9004)", batch)
+
+        Dim details = Instance.FoodInstrumentServiceAgent().GetBatchIssueHistoryDetail(batch).Tables(0).Rows.Cast(Of System.Data.DataRow)()
+        Assert.Equal({"90000101", "90000102"}, details.Select(Function(r) CStr(r("SerialNO"))).OrderBy(Function(n) n).ToArray())
+        Assert.All(details, Sub(r) Assert.Equal("10000004", r("householdid")))
+        Dim found = Instance.FoodInstrumentServiceAgent().GetFoodInstrumentsInBatch(batch, "", {9102}).Cast(Of WIC.FoodInstruments.FoodInstrumentBatchListItem)().Single()
+        Assert.Equal("90000102", found.SerialNumber)
+        Assert.Equal("10000004", found.HouseholdId)
+    End Sub
+
 End Class
