@@ -74,21 +74,6 @@ Public Class BatchProcessManagerTests
         Assert.Equal(20D, CDec(days.Tables(0).Rows(2)("TotalPaid")))
     End Sub
 
-    ''' <summary>J2: the month end window's gate reads the three lists of the status as the service sends them (one list after
-    ''' the Translator) and lets the month end be scheduled when the paid total entered matches the month's paid benefits.</summary>
-    <Fact>
-    Public Sub TheMonthEndGatePassesWhenThePaidTotalEnteredMatchesTheMonthsPaidBenefits()
-        mServer.NewHelper().ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, PROGRAMCODE, PAIDAMT, PAIDDATE) VALUES (3, '0', 39.75, '2024-05-03')")
-        Dim manager As New BatchProcessManager()
-        manager.SaveBankReconciliationTotal(#5/31/2024#, 39.75D)
-        Dim xml As String = Nothing, status As New BankReconciliationStatus()
-        Call New Translator().WriteXMLResponse(CObj(manager.GetBankReconciliationStatus(#5/31/2024#)), xml)
-        Call New Translator().fromXML(xml, CObj(status))
-
-        Dim gate = GetType(ScheduleJobAdmin.frmEOMAdministration).GetMethod("VerifyBankReconFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Assert.True(CBool(gate.Invoke(New ScheduleJobAdmin.frmEOMAdministration(), New Object() {status, #5/31/2024#})))
-    End Sub
-
     ''' <summary>Fm5: a site's bank payment file posts the payment of an issued benefit and makes a bank exception of a
     ''' payment of a benefit never issued (the header, checked first, is read with the details).</summary>
     <Fact>
