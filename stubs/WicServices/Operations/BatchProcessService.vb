@@ -6,7 +6,7 @@
 ' operations answer that the processor is not available. The conflict check of the scheduling windows (039 J1-J3)
 ' reads its answer as the Translator's XML even when no conflicting process runs. The bank payment file import of the
 ' bank exceptions window (061 frmProcessBankingFile, Fm5) answers its message and message box style; the batch file logs
-' of the EBT window are read from the central database.
+' and end-of-day logs of the EBT window are read from the central database.
 
 Imports Ralrivel.PrineTix
 
@@ -39,14 +39,25 @@ Namespace Global.WicServicesStandIn.Operations
         ''' <summary>The logs of a batch file type begun in the dates given (EBTBATCHTRANSACTIONLOG, which 052
         ''' QUALATIABatchFileSequenceNumber writes) as the window's dsEBTManageUtil reads them, the outcome as its number.</summary>
         Public Function GetBatchTransactionData(ByVal batchFileName As String, ByVal startDate As Date, ByVal endDate As Date) As String
+            Return ReadLog("SELECT UNIQUEMESSAGEID AS sequencenbr, USERID AS UserID, TRANSACTIONBEGINDATE AS TransBeginDt, TRANSACTIONENDDATE AS TransEndDt, OUTCOMETYPEID AS Outcome " &
+                "FROM EBTBATCHTRANSACTIONLOG WHERE BATCHTRANSACTIONTYPE = @key AND TRANSACTIONBEGINDATE >= @start AND TRANSACTIONBEGINDATE < @end ORDER BY TRANSACTIONBEGINDATE", "BatchTransLog", batchFileName, startDate, endDate)
+        End Function
+
+        ''' <summary>The end-of-day run's log messages in the dates given (SCHEDULEDJOBLOG, which 041 BatchProcessManager
+        ''' writes under "WICEOD", the end-of-day process id the code names) as the window's EBTEODLogData reads them.</summary>
+        Public Function GetEBTEODLogData(ByVal startDate As Date, ByVal endDate As Date) As String
+            Return ReadLog("SELECT LOGID AS LogID, PROCESSID AS ProcessID, LOGDTTM AS LogDttm, LOGTEXT AS LogText " &
+                "FROM SCHEDULEDJOBLOG WHERE PROCESSID = @key AND LOGDTTM >= @start AND LOGDTTM < @end ORDER BY LOGDTTM", "EBTEODLogData", "WICEOD", startDate, endDate)
+        End Function
+
+        Private Function ReadLog(ByVal sql As String, ByVal table As String, ByVal key As String, ByVal startDate As Date, ByVal endDate As Date) As String
             Dim data As New WIC.Utilities.dsEBTManageUtil()
             Try
-                Using command As New SqlClient.SqlCommand("SELECT UNIQUEMESSAGEID AS sequencenbr, USERID AS UserID, TRANSACTIONBEGINDATE AS TransBeginDt, TRANSACTIONENDDATE AS TransEndDt, OUTCOMETYPEID AS Outcome " &
-                        "FROM EBTBATCHTRANSACTIONLOG WHERE BATCHTRANSACTIONTYPE = @type AND TRANSACTIONBEGINDATE >= @start AND TRANSACTIONBEGINDATE < @end ORDER BY TRANSACTIONBEGINDATE", CType(DBHelper.DatabaseConnection, SqlClient.SqlConnection)), adapter As New SqlClient.SqlDataAdapter(command)
-                    command.Parameters.AddWithValue("@type", batchFileName)
+                Using command As New SqlClient.SqlCommand(sql, CType(DBHelper.DatabaseConnection, SqlClient.SqlConnection)), adapter As New SqlClient.SqlDataAdapter(command)
+                    command.Parameters.AddWithValue("@key", key)
                     command.Parameters.AddWithValue("@start", startDate.Date)
                     command.Parameters.AddWithValue("@end", endDate.Date.AddDays(1))
-                    adapter.Fill(data.Tables("BatchTransLog"))
+                    adapter.Fill(data.Tables(table))
                 End Using
             Finally
                 DBHelper.DatabaseConnection.Close()
