@@ -151,8 +151,8 @@ Public Class frmAddCategory
             mBrokenRules.Add(Rule.LevelTypeEnum.Break, ex.Message, String.Empty, String.Empty)
         Finally
             If mBrokenRules.Count > 0 Then
-                ' Button btnSave has DialogResult OK, which would close the dialog. Resetting it
-                ' to None keeps the form open so the user can correct the input.
+                ' Only a saved category sets OK, which closes the dialog; btnSave has no DialogResult
+                ' of its own, as Mono closes a modal form as soon as its button sets one.
                 Me.DialogResult = System.Windows.Forms.DialogResult.None
                 ' This is thrown from Finally so that btnSave_Click skips SaveCategory and shows
                 ' the broken rules through HandleException.
@@ -165,7 +165,7 @@ Public Class frmAddCategory
         Try
             Verify()
             SaveCategory()
-            Me.Close()
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             HandleException(ex, Text)
         End Try
