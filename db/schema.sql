@@ -5007,14 +5007,14 @@ CREATE TABLE V_FOODINSTRUMENT_REJECTION_INFO (
     RejectionDescription varchar(135) NULL
 );
 
--- V_FOOD_INSTRUMENT_ITEMS (a view in the product; a table here): Mapping/FIDetailListItemMapping.vb
-CREATE TABLE V_FOOD_INSTRUMENT_ITEMS (
-    SerialNo varchar(8) NULL,
-    FoodInstrumentId decimal(18,2) NULL,
-    ItemQuantity decimal(18,2) NULL,
-    FoodItemId decimal(18,2) NULL,
-    Description varchar(60) NULL
-);
+-- V_FOOD_INSTRUMENT_ITEMS: Mapping/FIDetailListItemMapping.vb; one row per item of a food instrument, with the
+-- instrument's serial number and the food item's description (the ids as decimals, as the mapping reads them).
+CREATE VIEW V_FOOD_INSTRUMENT_ITEMS AS
+SELECT fi.SERIALNO AS SerialNo, CAST(i.FOODINSTRUMENTID AS decimal(18,0)) AS FoodInstrumentId, i.ITEMQUANTITY AS ItemQuantity,
+       CAST(i.FOODITEMID AS decimal(18,0)) AS FoodItemId, f.DESCRIPTION AS Description
+FROM FOODINSTRUMENTITEM i
+JOIN FOODINSTRUMENT fi ON fi.FOODINSTRUMENTID = i.FOODINSTRUMENTID
+LEFT JOIN FOODITEM f ON f.FOODITEMID = i.FOODITEMID;
 
 -- V_FORMULAITEM (a view in the product; a table here): Mapping/FormulaItemMapping.vb
 CREATE TABLE V_FORMULAITEM (

@@ -47,8 +47,8 @@ Friend Class Engine
     Private textColumns As HashSet(Of String)
     Private dateColumns As HashSet(Of String)
     Private current As New Scope
-    ''' <summary>Each view's columns written CAST(... AS bit); read from sqlite_master when first needed.</summary>
-    Private viewBits As Dictionary(Of String, HashSet(Of String))
+    ''' <summary>Each view's columns written CAST(... AS bit/decimal/numeric), with their types; read from sqlite_master when first needed.</summary>
+    Private viewBits As Dictionary(Of String, Dictionary(Of String, String))
 
     Public Sub New(ByVal conn As SqliteConnection, ByVal dbName As String)
         Me.Conn = conn
@@ -385,11 +385,11 @@ Friend Class Engine
                     Next
                     rows.Add(vals)
                 End While
-                Dim bits As HashSet(Of String) = BitColumns(TSql.Tokenize(sql))
+                Dim bits As Dictionary(Of String, String) = CastColumns(TSql.Tokenize(sql))
                 cols = New List(Of ColInfo)
                 For k = 0 To n - 1
                     Dim kk As Integer = k
-                    If String.IsNullOrEmpty(decls(k)) AndAlso names(k) <> "" AndAlso bits.Contains(names(k)) Then decls(k) = "bit"
+                    If String.IsNullOrEmpty(decls(k)) AndAlso names(k) <> "" AndAlso bits.ContainsKey(names(k)) Then decls(k) = bits(names(k))
                     cols.Add(ColInfo.ForColumn(names(k), decls(k), rows.Select(Function(x) x(kk))))
                 Next
             End Using
@@ -405,23 +405,23 @@ Friend Class Engine
         End Using
     End Function
 
-    ''' <summary>The names of the columns a query's own select list, or a view it reads, writes CAST(... AS bit).</summary>
-    Private Function BitColumns(ByVal L As List(Of Tok)) As HashSet(Of String)
-        Dim r As HashSet(Of String) = TSql.BitColumns(L)
+    ''' <summary>The columns a query's own select list, or a view it reads, writes CAST(... AS bit/decimal/numeric), with their types.</summary>
+    Private Function CastColumns(ByVal L As List(Of Tok)) As Dictionary(Of String, String)
+        Dim r As Dictionary(Of String, String) = TSql.CastColumns(L)
         If viewBits Is Nothing Then
-            viewBits = New Dictionary(Of String, HashSet(Of String))(StringComparer.OrdinalIgnoreCase)
+            viewBits = New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
             Using cmd As New SqliteCommand("SELECT name, sql FROM sqlite_master WHERE type = 'view'", Conn)
                 Using rd = cmd.ExecuteReader()
                     While rd.Read()
-                        Dim b = TSql.BitColumns(TSql.Tokenize(rd.GetString(1)))
+                        Dim b = TSql.CastColumns(TSql.Tokenize(rd.GetString(1)))
                         If b.Count > 0 Then viewBits(rd.GetString(0)) = b
                     End While
                 End Using
             End Using
         End If
         For Each t In L.Where(Function(x) x.IsName)
-            Dim b As HashSet(Of String) = Nothing
-            If viewBits.TryGetValue(t.Name, b) Then r.UnionWith(b)
+            Dim b As Dictionary(Of String, String) = Nothing
+            If viewBits.TryGetValue(t.Name, b) Then b.ToList().ForEach(Sub(kv) r(kv.Key) = kv.Value)
         Next
         Return r
     End Function

@@ -5,7 +5,7 @@
 ' SCOPE_IDENTITY/@@IDENTITY, table hints, INSERT without INTO, #temp tables (SQLite TEMP tables of the session,
 ' SELECT ... INTO #t made CREATE TEMP TABLE "#t" AS SELECT ...), table variables (DECLARE @t TABLE (...): a TEMP table
 ' "@t" of the session, as a #temp table), and, in CREATE TABLE, an IDENTITY column (made the table's rowid, so SQLite
-' numbers the rows). BitColumns names the result columns a query gives as CAST(... AS bit) / CONVERT(bit, ...).
+' numbers the rows). CastColumns names the result columns a query gives as CAST(... AS bit/decimal/numeric) / CONVERT(bit, ...).
 
 Friend Enum TK
     Space
@@ -595,23 +595,23 @@ Friend Module TSql
     End Function
 
     ''' <summary>
-    ''' The names of the result columns written CAST(x AS bit) or CONVERT(bit, x) (rewritten: tsql_convert('bit', ...))
-    ''' and named by an alias, in a statement or a view's definition: SQL Server gives such a column as a bit, while
-    ''' SQLite knows a column's type only when it is read straight from a table column.
+    ''' The result columns written CAST(x AS bit) or CONVERT(bit, x) (rewritten: tsql_convert('bit', ...)), or as decimal
+    ''' or numeric, and named by an alias, in a statement or a view's definition, with their types: SQL Server gives such
+    ''' a column as a bit or a decimal, while SQLite knows a column's type only when it is read straight from a table column.
     ''' </summary>
-    Public Function BitColumns(ByVal L As List(Of Tok)) As HashSet(Of String)
-        Dim r As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+    Public Function CastColumns(ByVal L As List(Of Tok)) As Dictionary(Of String, String)
+        Dim r As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
         Dim notAlias As String() = {"FROM", "END", "ORDER", "GROUP", "UNION", "LIMIT", "EXCEPT", "INTERSECT", "COLLATE", "ESCAPE"}
         For k = 0 To L.Count - 1
             If Not L(k).Isw("TSQL_CONVERT") Then Continue For
             Dim open As Integer = NextSig(L, k)
             If open >= L.Count OrElse L(open).Kind <> TK.LParen Then Continue For
             Dim typ As Integer = NextSig(L, open)
-            If typ >= L.Count OrElse L(typ).Kind <> TK.Str OrElse L(typ).Text.Trim("'"c).Trim().ToLowerInvariant() <> "bit" Then Continue For
+            If typ >= L.Count OrElse L(typ).Kind <> TK.Str OrElse Not {"bit", "decimal", "numeric"}.Contains(L(typ).Text.Trim("'"c).Split("("c)(0).Trim().ToLowerInvariant()) Then Continue For
             Dim a As Integer = NextSig(L, MatchParen(L, open))
             Dim saidAs As Boolean = a < L.Count AndAlso L(a).Isw("AS")
             If saidAs Then a = NextSig(L, a)
-            If a < L.Count AndAlso L(a).IsName AndAlso (saidAs OrElse L(a).Kind = TK.Quoted OrElse Not (L(a).Isw(NotOperand) OrElse L(a).Isw(notAlias))) Then r.Add(L(a).Name)
+            If a < L.Count AndAlso L(a).IsName AndAlso (saidAs OrElse L(a).Kind = TK.Quoted OrElse Not (L(a).Isw(NotOperand) OrElse L(a).Isw(notAlias))) Then r(L(a).Name) = L(typ).Text.Trim("'"c)
         Next
         Return r
     End Function

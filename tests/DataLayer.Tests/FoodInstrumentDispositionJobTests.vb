@@ -20,4 +20,13 @@ Public Class FoodInstrumentDispositionJobTests
         Assert.Equal({"30000311:0:Eva", "30000312:4:Eva"}, found.Select(Function(f) f.CheckNumber & ":" & f.CheckStatus & ":" & f.FirstName).OrderBy(Function(s) s))
     End Sub
 
+    ''' <summary>The disposition window's Food Items (frmFoodInstrumentItems: GetFoodItemDetailListItems) of one instrument.</summary>
+    <Fact>
+    Public Sub AnInstrumentsFoodItemsAreListedWithTheirQuantityAndDescription()
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO) VALUES (321, 32, '30000321')")
+        Exec("INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY, FOODITEMID) VALUES (321, 201, 2, 101), (321, 203, 8, 103)")
+        Dim items = New WIC.FoodInstruments.FoodInstrumentsManager().GetFoodItemDetailListItems("30000321").Cast(Of WIC.FoodInstruments.FIDetailListItem)()
+        Assert.Equal({"321:101:2:Milk, gallon", "321:103:8:Infant formula, powder"}, items.Select(Function(i) i.FoodInstrumentId & ":" & i.FoodItemId & ":" & i.ItemQuantity.ToString("0") & ":" & i.Description).OrderBy(Function(s) s))
+    End Sub
+
 End Class
