@@ -76,7 +76,7 @@ Partial Class frmStateOfficeReportList
         Me.Name = "frmStateOfficeReportList"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Generate Reports"
-        Me.grpSelectReport.ResumeLayout(False)
+        Me.grpSelectReport.ResumeLayout(True)
         Me.ResumeLayout(False)
 
     End Sub
