@@ -3510,6 +3510,22 @@ CREATE TABLE CASELOADCOUNTENROLLMENT (
     AMOUNTBREASTFED varchar(1) NULL,
     PRIMARY KEY (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE)
 );
+-- The unduplicated counts of a federal fiscal year, one row a participant (044 CaseLoadReportBase's names): the
+-- month (CCYYMM), agency and WIC status of her enrollment, reported and redeemed participation.
+CREATE TABLE CaseloadCountUndupFederal (
+    FiscalYear int NOT NULL,
+    StateWICID varchar(8) NOT NULL,
+    EnrollPartCYM int NULL,
+    EnrollPartAgencyID varchar(3) NULL,
+    EnrollPartWICStatus varchar(1) NULL,
+    ReportedPartCYM int NULL,
+    ReportedPartAgencyID varchar(3) NULL,
+    ReportedPartWICStatus varchar(1) NULL,
+    RedeemedPartCYM int NULL,
+    RedeemedPartAgencyID varchar(3) NULL,
+    RedeemedPartWICStatus varchar(1) NULL,
+    PRIMARY KEY (FiscalYear, StateWICID)
+);
 
 -- FUNDOBLIGATIONVARIANT: Mapping/FundObligationVariantMapping.vb
 CREATE TABLE FUNDOBLIGATIONVARIANT (
