@@ -4,7 +4,8 @@
 ''' Participants per Formula Type (the query texts of their views), Participant High Risk (uspGetHighRiskParticipants) and
 ''' its state summary (V_PARTICIPANT_HIGHRISK's SQLTEXT2),
 ''' Peer Counselor Contact Pending - Breastfeeding and Frequency - Prenatal (GetPCContactPendingBf, GetPCContactFreqPn), the
-''' folder's EBT shopping list (GetEbtIssuance, its text parameters sent as NVarChar).
+''' folder's EBT shopping list (GetEbtIssuance, its text parameters sent as NVarChar), the state office's Redeemed
+''' Participation WIC - Monthly Unduplicated (uspRedeemParticipationWicUnduplicated_Select).
 ''' </summary>
 Public Class ParticipantReportJobTests
     Inherits ClinicJobTestBase
@@ -121,6 +122,15 @@ Public Class ParticipantReportJobTests
             New String() {"@participantHouseholdId", CStr(SqlDbType.NVarChar), "20", "10000071"},
             New String() {"@participantWicId", CStr(SqlDbType.NVarChar), "20", ""}})
         Assert.Equal({"20000071:2"}, ds.Aggregated.Select(Function(r) r.StateWICID & ":" & r.Qty))
+    End Sub
+
+    <Fact>
+    Public Sub RedeemedParticipationCountsEachRedeemingParticipantOnceAMonth()
+        For Each row In {"202611, '20000075', '0', 'Y'", "202611, '20000075', '1', 'Y'", "202612, '20000076', '0', 'N'"}
+            Exec("INSERT INTO CASELOADCOUNT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, RDMDTHISMONTH, AGENCYID, SERVICESITEID, WICSTATUS) VALUES (" & row & ", '010', '011', 'P')")
+        Next
+        Dim ds = New WIC.CaseloadMgmt.rptdParticipationWicUnDupli(New WIC.CaseloadMgmt.dsrptdParticipationWicUnDupli).LoadRptdParticipationWicUnDuplicated(12, 2026, False)
+        Assert.Equal({"1:0"}, ds.rptdParticipationWicUnDupli.Select(Function(r) r.NOVCnt & ":" & r.DECCnt))
     End Sub
 
 End Class
