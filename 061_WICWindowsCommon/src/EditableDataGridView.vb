@@ -1419,13 +1419,15 @@ Public Class EditableDataGridView
     ''' A row the user adds to a bound grid. Under Mono the grid adds it again while it moves to the row it added (on an
     ''' empty list ending the first, still without the values the UserAddedRow handler gives it), shows no new row below
     ''' it (a cell of it left ended the row and added yet another) and shows it twice once it is ended: the row is added
-    ''' once and ended with the values the handler gives it, and its second showing, last, is the new row below it.
+    ''' once and ended with the values the handler gives it, and its second showing, last, is the new row below it. Mono
+    ''' raises no DefaultValuesNeeded: the row added takes its defaults here.
     ''' </summary>
     Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
         If mAddingRow Then Exit Sub
         mAddingRow = True
         Try
             MyBase.OnUserAddedRow(e)
+            OnDefaultValuesNeeded(New DataGridViewRowEventArgs(Me.CurrentRow))
             Dim editing As FieldInfo = GetType(DataGridView).GetField("new_row_editing", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim list As CurrencyManager = If(Me.DataSource Is Nothing, Nothing, TryCast(Me.BindingContext(Me.DataSource, Me.DataMember), CurrencyManager))
             If list IsNot Nothing AndAlso editing IsNot Nothing Then

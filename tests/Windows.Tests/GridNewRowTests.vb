@@ -26,4 +26,34 @@ Public Class GridNewRowTests
         End Using
     End Sub
 
+
+    <Fact>
+    Public Sub AStepAddedTakesItsDefaultsAndTheIdOfTheEventChosen()
+        Using form As New DRALENIA.BPDS.Windows.Forms.Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable(), events As New DataTable()
+            events.Columns.Add("ID", GetType(Integer))
+            events.Columns.Add("Text")
+            events.Rows.Add(1, "Applicant")
+            events.Rows.Add(7, "Monitoring Visit")
+            table.Columns.Add("Active", GetType(Boolean))
+            table.Columns.Add("EventID", GetType(Integer))
+            grid.Columns.Add(New DataGridViewCheckBoxColumn With {.Name = "Active", .DataPropertyName = "Active", .TrueValue = "True", .FalseValue = "False"})
+            grid.Columns.Add(New DataGridViewComboBoxColumn With {.Name = "EventID", .DataPropertyName = "EventID", .DataSource = events, .ValueMember = "ID", .DisplayMember = "Text"})
+            AddHandler grid.DefaultValuesNeeded, Sub(sender, e) e.Row.Cells("Active").Value = True
+            form.Controls.Add(grid)
+            grid.DataSource = table
+            form.Show()
+
+            grid.CurrentCell = grid(1, grid.NewRowIndex)
+            grid.BeginEdit(True)
+            grid.CurrentCell = grid(1, 0)
+            grid.BeginEdit(True)
+            Dim editor As ComboBox = DirectCast(grid.EditingControl, ComboBox)
+            editor.SelectedIndex = 1
+            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(editor, {EventArgs.Empty})
+            grid.CurrentCell = grid(0, 0)
+
+            Assert.Equal({"True 7"}, table.Rows.Cast(Of DataRow)().Select(Function(row) row("Active") & " " & row("EventID")))
+        End Using
+    End Sub
+
 End Class

@@ -878,6 +878,7 @@ Public Class Form
             AddHandler DirectCast(ctl, DataGridView).CellContentClick, AddressOf CheckBoxCellContentClick
             AddHandler DirectCast(ctl, DataGridView).CellFormatting, AddressOf ComboBoxCellFormatting
             AddHandler DirectCast(ctl, DataGridView).CellValueChanged, AddressOf ComboBoxCellValueChanged
+            AddHandler DirectCast(ctl, DataGridView).EditingControlShowing, AddressOf ComboBoxEditingControlShowing
         End If
 
         For Each child As Control In ctl.Controls
@@ -887,7 +888,8 @@ Public Class Form
 
     ''' <summary>
     ''' A check box column whose TrueValue/FalseValue are not Booleans (a 'Y'/'N' column): Mono's check box cell reads
-    ''' only a Boolean value (it drew 'Y' unchecked and a click wrote "True"), so the cell is drawn and toggled by them.
+    ''' only a Boolean value (it drew 'Y' unchecked and a click wrote "True"), so the cell is drawn and toggled by them, as
+    ''' texts (a Boolean column with TrueValue "True").
     ''' </summary>
     Private Function TrueFalseColumn(ByVal grid As DataGridView, ByVal columnIndex As Integer, ByVal rowIndex As Integer) As DataGridViewCheckBoxColumn
         If rowIndex < 0 OrElse columnIndex < 0 Then Return Nothing
@@ -900,7 +902,7 @@ Public Class Form
         If column Is Nothing OrElse e.Handled Then Exit Sub
         e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
         CheckBoxRenderer.DrawCheckBox(e.Graphics, New System.Drawing.Point(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2), _
-            If(Object.Equals(e.Value, column.TrueValue), System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal, System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal))
+            If(e.Value & "" = column.TrueValue & "", System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal, System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal))
         e.Handled = True
     End Sub
     Private Sub CheckBoxCellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
@@ -908,7 +910,7 @@ Public Class Form
         Dim column As DataGridViewCheckBoxColumn = TrueFalseColumn(grid, e.ColumnIndex, e.RowIndex)
         If column Is Nothing OrElse grid(e.ColumnIndex, e.RowIndex).ReadOnly Then Exit Sub
         grid.CancelEdit()
-        grid(e.ColumnIndex, e.RowIndex).Value = If(Object.Equals(grid(e.ColumnIndex, e.RowIndex).Value, column.TrueValue), column.FalseValue, column.TrueValue)
+        grid(e.ColumnIndex, e.RowIndex).Value = If(grid(e.ColumnIndex, e.RowIndex).Value & "" = column.TrueValue & "", column.FalseValue, column.TrueValue)
     End Sub
 
     ''' <summary>
@@ -930,6 +932,22 @@ Public Class Form
         If e.RowIndex < 0 OrElse text Is Nothing Then Exit Sub
         e.Value = text
         e.FormattingApplied = True
+    End Sub
+    ''' <summary>
+    ''' Mono commits a combo box cell's text, which a column of ids of another type (a number) does not take, so the cell
+    ''' stayed in edit: the value of the item chosen is kept at once and the edit ended.
+    ''' </summary>
+    Private Sub ComboBoxEditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
+        If Not TypeOf e.Control Is DataGridViewComboBoxEditingControl Then Exit Sub
+        RemoveHandler DirectCast(e.Control, ComboBox).SelectionChangeCommitted, AddressOf ComboBoxChosen
+        AddHandler DirectCast(e.Control, ComboBox).SelectionChangeCommitted, AddressOf ComboBoxChosen
+    End Sub
+    Private Sub ComboBoxChosen(ByVal sender As Object, ByVal e As EventArgs)
+        Dim editor As DataGridViewComboBoxEditingControl = DirectCast(sender, DataGridViewComboBoxEditingControl)
+        Dim grid As DataGridView = editor.EditingControlDataGridView
+        If editor.DataSource Is Nothing OrElse String.IsNullOrEmpty(editor.ValueMember) OrElse editor.SelectedValue Is Nothing OrElse grid.CurrentCellAddress.Y = grid.NewRowIndex Then Exit Sub
+        grid.CurrentCell.Value = editor.SelectedValue
+        grid.CancelEdit()
     End Sub
     Private Sub ComboBoxCellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
         If e.RowIndex < 0 Then Exit Sub
