@@ -935,7 +935,7 @@ Public Class Form
     End Sub
     ''' <summary>
     ''' Mono commits a combo box cell's text, which a column of ids of another type (a number) does not take, so the cell
-    ''' stayed in edit: the value of the item chosen is kept at once and the edit ended.
+    ''' stayed in edit: the value of the item chosen is kept at once and the edit ended, keys going to the grid again.
     ''' </summary>
     Private Sub ComboBoxEditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
         If Not TypeOf e.Control Is DataGridViewComboBoxEditingControl Then Exit Sub
@@ -948,6 +948,7 @@ Public Class Form
         If editor.DataSource Is Nothing OrElse String.IsNullOrEmpty(editor.ValueMember) OrElse editor.SelectedValue Is Nothing OrElse grid.CurrentCellAddress.Y = grid.NewRowIndex Then Exit Sub
         grid.CurrentCell.Value = editor.SelectedValue
         grid.CancelEdit()
+        grid.Focus()
     End Sub
     Private Sub ComboBoxCellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
         If e.RowIndex < 0 Then Exit Sub
