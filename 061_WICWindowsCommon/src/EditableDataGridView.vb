@@ -591,7 +591,7 @@ Public Class EditableDataGridView
     Protected Overrides Sub OnEnter(e As EventArgs)
         Try
             If Me.SelectionMode = DataGridViewSelectionMode.CellSelect Then
-                If Me.SelectedCells.Count > 0 Then
+                If Me.SelectedCells.Count > 0 AndAlso Not Me.IsCurrentCellInEditMode Then
                     Me.CurrentCell = Me.SelectedCells(0)
                 Else
                     MyBase.OnEnter(e)

@@ -56,4 +56,25 @@ Public Class GridNewRowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ACellMovedToInTheRowBeingEditedIsEditedOnEnter()
+        Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable()
+            table.Columns.Add("Benefit", GetType(String))
+            table.Columns.Add("Paid", GetType(String))
+            table.Rows.Add("60000611", "")
+            grid.AllowUserToAddRows = False
+            grid.EditMode = DataGridViewEditMode.EditOnEnter
+            grid.AddTextBoxColumn("Benefit", GetType(String), "Benefit")
+            grid.AddTextBoxColumn("Paid", GetType(String), "Paid")
+            form.Controls.Add(grid)
+            grid.DataSource = table
+            form.Show()
+
+            grid.CurrentCell = grid(1, 0)
+
+            Assert.Equal(New System.Drawing.Point(1, 0), grid.CurrentCellAddress)
+            Assert.True(grid.IsCurrentCellInEditMode)
+        End Using
+    End Sub
+
 End Class
