@@ -801,16 +801,25 @@ Public Class EditableDataGridView
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Mono raises CellValueChanged again for a value a CellValueChanged handler sets on the cell it is told of (even the
+    ''' same value), which never ended: a cell's change is not told of again while it is being told of.
+    ''' </summary>
     Protected Overrides Sub OnCellValueChanged(e As DataGridViewCellEventArgs)
+        Dim told As System.Drawing.Point = mCellTold
         Try
-            If Not Me.SuppressDataChanges Then
+            If Not Me.SuppressDataChanges AndAlso Not mCellTold.Equals(New System.Drawing.Point(e.ColumnIndex, e.RowIndex)) Then
+                mCellTold = New System.Drawing.Point(e.ColumnIndex, e.RowIndex)
                 MyBase.OnCellValueChanged(e)
             End If
 
         Catch ex As Exception
             HandleException(ex)
+        Finally
+            mCellTold = told
         End Try
     End Sub
+    Private mCellTold As New System.Drawing.Point(-1, -1)
 
     Protected Overrides Sub OnCellParsing(e As DataGridViewCellParsingEventArgs)
         Dim strDateValue As String

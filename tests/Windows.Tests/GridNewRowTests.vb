@@ -77,4 +77,23 @@ Public Class GridNewRowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ARowMarkedChangedAsAPaidAmountIsTypedIsSavedOnce()
+        Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable()
+            table.Columns.Add("Paid", GetType(String))
+            table.Rows.Add("")
+            grid.AllowUserToAddRows = False
+            grid.AddTextBoxColumn("Paid", GetType(String), "Paid")
+            grid.AddCheckBoxColumn("HasChanges", GetType(Boolean), Nothing)
+            AddHandler grid.CellValueChanged, Sub(sender, e) grid(1, e.RowIndex).Value = True
+            form.Controls.Add(grid)
+            grid.DataSource = table
+            form.Show()
+
+            grid(0, 0).Value = "25.50"
+
+            Assert.Equal({"25.50 True"}, {table.Rows(0)("Paid") & " " & grid(1, 0).Value})
+        End Using
+    End Sub
+
 End Class
