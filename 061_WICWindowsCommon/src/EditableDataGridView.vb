@@ -591,7 +591,7 @@ Public Class EditableDataGridView
     Protected Overrides Sub OnEnter(e As EventArgs)
         Try
             If Me.SelectionMode = DataGridViewSelectionMode.CellSelect Then
-                If Me.SelectedCells.Count > 0 Then
+                If Me.SelectedCells.Count > 0 AndAlso Not Me.IsCurrentCellInEditMode Then
                     Me.CurrentCell = Me.SelectedCells(0)
                 Else
                     MyBase.OnEnter(e)
@@ -801,16 +801,25 @@ Public Class EditableDataGridView
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Mono raises CellValueChanged again for a value a CellValueChanged handler sets on the cell it is told of (even the
+    ''' same value), which never ended: a cell's change is not told of again while it is being told of.
+    ''' </summary>
     Protected Overrides Sub OnCellValueChanged(e As DataGridViewCellEventArgs)
+        Dim told As System.Drawing.Point = mCellTold
         Try
-            If Not Me.SuppressDataChanges Then
+            If Not Me.SuppressDataChanges AndAlso Not mCellTold.Equals(New System.Drawing.Point(e.ColumnIndex, e.RowIndex)) Then
+                mCellTold = New System.Drawing.Point(e.ColumnIndex, e.RowIndex)
                 MyBase.OnCellValueChanged(e)
             End If
 
         Catch ex As Exception
             HandleException(ex)
+        Finally
+            mCellTold = told
         End Try
     End Sub
+    Private mCellTold As New System.Drawing.Point(-1, -1)
 
     Protected Overrides Sub OnCellParsing(e As DataGridViewCellParsingEventArgs)
         Dim strDateValue As String
@@ -1419,13 +1428,15 @@ Public Class EditableDataGridView
     ''' A row the user adds to a bound grid. Under Mono the grid adds it again while it moves to the row it added (on an
     ''' empty list ending the first, still without the values the UserAddedRow handler gives it), shows no new row below
     ''' it (a cell of it left ended the row and added yet another) and shows it twice once it is ended: the row is added
-    ''' once and ended with the values the handler gives it, and its second showing, last, is the new row below it.
+    ''' once and ended with the values the handler gives it, and its second showing, last, is the new row below it. Mono
+    ''' raises no DefaultValuesNeeded: the row added takes its defaults here.
     ''' </summary>
     Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
         If mAddingRow Then Exit Sub
         mAddingRow = True
         Try
             MyBase.OnUserAddedRow(e)
+            OnDefaultValuesNeeded(New DataGridViewRowEventArgs(Me.CurrentRow))
             Dim editing As FieldInfo = GetType(DataGridView).GetField("new_row_editing", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim list As CurrencyManager = If(Me.DataSource Is Nothing, Nothing, TryCast(Me.BindingContext(Me.DataSource, Me.DataMember), CurrencyManager))
             If list IsNot Nothing AndAlso editing IsNot Nothing Then
