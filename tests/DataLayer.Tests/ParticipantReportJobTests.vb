@@ -5,7 +5,7 @@
 ''' its state summary (V_PARTICIPANT_HIGHRISK's SQLTEXT2),
 ''' Peer Counselor Contact Pending - Breastfeeding and Frequency - Prenatal (GetPCContactPendingBf, GetPCContactFreqPn), the
 ''' folder's EBT shopping list (GetEbtIssuance, its text parameters sent as NVarChar), the state office's Redeemed
-''' Participation WIC - Monthly Unduplicated (uspRedeemParticipationWicUnduplicated_Select).
+''' and Reported Participation WIC - Monthly Unduplicated (uspRedeem/uspRptdParticipationWicUnduplicated_Select).
 ''' </summary>
 Public Class ParticipantReportJobTests
     Inherits ClinicJobTestBase
@@ -127,10 +127,12 @@ Public Class ParticipantReportJobTests
     <Fact>
     Public Sub RedeemedParticipationCountsEachRedeemingParticipantOnceAMonth()
         For Each row In {"202611, '20000075', '0', 'Y'", "202611, '20000075', '1', 'Y'", "202612, '20000076', '0', 'N'"}
-            Exec("INSERT INTO CASELOADCOUNT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, RDMDTHISMONTH, AGENCYID, SERVICESITEID, WICSTATUS) VALUES (" & row & ", '010', '011', 'P')")
+            Exec("INSERT INTO CASELOADCOUNT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, RDMDTHISMONTH, AGENCYID, SERVICESITEID, WICSTATUS, RPTEDTHISMONTH) VALUES (" & row & ", '010', '011', 'P', 'Y')")
         Next
         Dim ds = New WIC.CaseloadMgmt.rptdParticipationWicUnDupli(New WIC.CaseloadMgmt.dsrptdParticipationWicUnDupli).LoadRptdParticipationWicUnDuplicated(12, 2026, False)
         Assert.Equal({"1:0"}, ds.rptdParticipationWicUnDupli.Select(Function(r) r.NOVCnt & ":" & r.DECCnt))
+        ds = New WIC.CaseloadMgmt.rptdParticipationWicUnDupli(New WIC.CaseloadMgmt.dsrptdParticipationWicUnDupli).LoadRptdParticipationWicUnDuplicated(12, 2026, True)
+        Assert.Equal({"1:1"}, ds.rptdParticipationWicUnDupli.Select(Function(r) r.NOVCnt & ":" & r.DECCnt))
     End Sub
 
 End Class
