@@ -1992,6 +1992,10 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('VOIDREASON', '2', 'Damaged', 2, 'Y', 'N', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('VOIDREASON', '3', 'Returned by participant', 3, 'Y', 'N', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('VOIDREASON', '9', 'Other', 4, 'Y', 'N', 'N');
+-- Reasons the code sets itself: 'A' household change (009 CheckProcess voids the current benefits the processor lacks,
+-- as 059 VoidReasonTypeEnum names it), 'B' voided and reprinted (030 frmBatchIssueOptionsReprint, Generate Checks).
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('VOIDREASON', 'A', 'Household change', 5, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('VOIDREASON', 'B', 'Voided and reprinted', 6, 'Y', 'Y', 'N');
 
 -- The reasons a member moves to another household (dictionary HSHLDCHRSN; 062 frmHouseholdSelect offers them and
 -- requires one when staff change a member's household ID, 055 ParticipantManager.SaveHouseholdChange stores the code
