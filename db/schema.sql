@@ -4857,47 +4857,26 @@ CREATE TABLE V_EBTFoodInstruments (
     PRIMARY KEY (FOODINSTRUMENTSETID, FOODINSTRUMENTID)
 );
 
--- V_FISET_HISTORY (a view in the product; a table here): Mapping/FISetHistoryItemMapping.vb
-CREATE TABLE V_FISET_HISTORY (
-    FOODINSTRUMENTSETID int NOT NULL,
-    STATEWICID varchar(8) NULL,
-    PARTICIPATIONDATE varchar(6) NULL,
-    ISSUEDDATE datetime NULL,
-    PRINTEDFDTU datetime NULL,
-    FIRSTUSEDATE datetime NULL,
-    LASTUSEDATE datetime NULL,
-    CycleAdjust varchar(1) NULL,
-    Added varchar(1) NULL,
-    Replacement varchar(1) NULL,
-    PACKAGESIZE int NOT NULL,
-    WICSTATUS varchar(1) NULL,
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    MAILED varchar(1) NULL,
-    PRIMARY KEY (FOODINSTRUMENTSETID, PACKAGESIZE)
-);
+-- V_FISET_HISTORY: Mapping/FISetHistoryItemMapping.vb (FoodInstrumentsManager.GetFISetHistory by WIC ID; 030
+-- frmBatchIssueHistoryDetail's Details, the participant's benefit history). In the product a view: each benefit set.
+CREATE VIEW V_FISET_HISTORY AS
+SELECT s.FOODINSTRUMENTSETID, s.STATEWICID, s.PARTICIPATIONDATE, s.ISSUEDDATE, s.PRINTEDFDTU, s.FIRSTUSEDATE, s.LASTUSEDATE,
+       s.CycleAdjust, s.Added, s.Replacement, s.PACKAGESIZE, s.WICSTATUS, s.AGENCYID, s.SERVICESITEID, s.MAILED
+FROM FOODINSTRUMENTSET s;
 
--- V_FI_HISTORY (a view in the product; a table here): Mapping/FIHistoryItemMapping.vb
-CREATE TABLE V_FI_HISTORY (
-    FOODINSTRUMENTID int NOT NULL,
-    FOODINSTRUMENTSETID int NOT NULL,
-    STATEWICID varchar(8) NULL,
-    SERIALNO varchar(8) NULL,
-    Reprint varchar(1) NULL,
-    PAIDDATE datetime NULL,
-    PAIDAMT decimal(18,2) NULL,
-    VOIDEDDATE datetime NULL,
-    REPORTEDLOSTDATE datetime NULL,
-    REPORTEDSTOLENDATE datetime NULL,
-    CREATEUSERID varchar(20) NULL,
-    STAFFIDVOIDSTOLEN varchar(10) NULL,
-    VoidReason varchar(100) NULL,
-    DirectShip varchar(1) NULL,
-    HasShoppingList varchar(1) NULL,
-    CSignature varchar(500) NULL,
-    EXPIRATIONDATE datetime NULL,
-    PRIMARY KEY (FOODINSTRUMENTID, FOODINSTRUMENTSETID)
-);
+-- V_FI_HISTORY: Mapping/FIHistoryItemMapping.vb (FoodInstrumentsManager.GetFIHistory by WIC ID). In the product a view:
+-- each benefit of a member's sets, its void reason as the VOIDREASON dictionary's description, direct shipped when
+-- its delivery system is 'S' (as v_DirectShippedItems), its signature from FOODINSTRUMENTESIGN; no table here
+-- records a shopping list.
+CREATE VIEW V_FI_HISTORY AS
+SELECT fi.FOODINSTRUMENTID, fi.FOODINSTRUMENTSETID, s.STATEWICID, fi.SERIALNO, fi.Reprint, fi.PAIDDATE, fi.PAIDAMT,
+       fi.VOIDEDDATE, fi.REPORTEDLOSTDATE, fi.REPORTEDSTOLENDATE, fi.CREATEUSERID, fi.STAFFIDVOIDSTOLEN,
+       r.DESCRIPTION AS VoidReason, CASE WHEN fi.DELIVERYSYSTEMTYPE = 'S' THEN 'Y' ELSE 'N' END AS DirectShip,
+       'N' AS HasShoppingList, e.CSIGNATURE AS CSignature, fi.EXPIRATIONDATE
+FROM FOODINSTRUMENT fi
+JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = fi.FOODINSTRUMENTSETID
+LEFT JOIN REFERENCEDICTIONARY r ON r.CATEGORY = 'VOIDREASON' AND r.EXTERNALID = fi.VOIDREASON
+LEFT JOIN FOODINSTRUMENTESIGN e ON e.FOODINSTRUMENTESIGNID = fi.FOODINSTRUMENTESIGNID;
 
 -- V_FI_TYPE_REFERENCE_BY_QUANTITY (a view in the product; a table here): Mapping/FITypeReferenceReportListItem_ByQuantity_Mapping.vb
 CREATE TABLE V_FI_TYPE_REFERENCE_BY_QUANTITY (

@@ -437,6 +437,12 @@ Friend Module TSql
                     depth -= 1
                 Case TK.Str
                     L(i) = New Tok(TK.Str, NormalizeDateLiteral(t.Text))
+                    ' SQL Server compares strings as if the shorter were padded with blanks (SERIALNO = '30000421 '
+                    ' finds 30000421): a literal compared by = or <> loses its trailing blanks.
+                    Dim pe As Integer = PrevSig(L, i)
+                    If t.Text.EndsWith(" '") AndAlso pe >= 0 AndAlso L(pe).Kind = TK.Op AndAlso {"=", "<>", "!="}.Contains(L(pe).Text) Then
+                        L(i) = New Tok(TK.Str, L(i).Text.Substring(0, L(i).Text.Length - 1).TrimEnd(" "c) & "'")
+                    End If
                 Case TK.Var
                     If ctx.IsTableVar(t.Text) Then
                         ' a table variable: the session's TEMP table "@t" (made by DECLARE @t TABLE, see Engine)

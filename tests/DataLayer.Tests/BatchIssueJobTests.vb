@@ -116,4 +116,22 @@ Public Class BatchIssueJobTests
         Assert.Equal("10000004", found.HouseholdId)
     End Sub
 
+    ''' <summary>
+    ''' Batch Details' Details of a benefit the reprint voided (frmBatchIssueOptionsReprint voids it with reason "B";
+    ''' frmBatchIssueHistoryDetail.ShowDetails reads GetFIHistory, frmCheckDetails its creator by serial number).
+    ''' </summary>
+    <Fact>
+    Public Sub ABenefitVoidedByTheReprintShowsItsReasonAndWhoIssuedIt()
+        AddHousehold("10000005")
+        AddMember("20000005", "10000005", "Eve", Today.AddYears(-30), "P")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, FIRSTUSEDATE, LASTUSEDATE) VALUES (9005, '20000005', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}')", Today, Today.AddDays(30))
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, CREATEUSERID) VALUES (9105, 9005, '90000105', 'clinic1')")
+        Dim agent = Instance.FoodInstrumentServiceAgent()
+        agent.VoidFoodInstrument("90000105", Today, "B", False, Nothing, WIC.Common.ModeEnum.None, WIC.Common.ReprintReasonEnum.None, WIC.Common.BenefitsRePrintReasonEnum.None)
+
+        Dim benefit = agent.GetFIHistory("20000005").Cast(Of WIC.FoodInstruments.FIHistoryItem)().Single()
+        Assert.Equal("Voided and reprinted", benefit.VoidReason)
+        Assert.Equal("clinic1", agent.GetStaffMemberIDOnFoodInstrument("90000105"))
+    End Sub
+
 End Class
