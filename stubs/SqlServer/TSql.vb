@@ -438,9 +438,9 @@ Friend Module TSql
                 Case TK.Str
                     L(i) = New Tok(TK.Str, NormalizeDateLiteral(t.Text))
                     ' SQL Server compares strings as if the shorter were padded with blanks (SERIALNO = '30000421 '
-                    ' finds 30000421): a literal compared by = or <> loses its trailing blanks.
+                    ' finds 30000421): a literal compared by = or <> loses its trailing blanks (an all-blank one stays).
                     Dim pe As Integer = PrevSig(L, i)
-                    If t.Text.EndsWith(" '") AndAlso pe >= 0 AndAlso L(pe).Kind = TK.Op AndAlso {"=", "<>", "!="}.Contains(L(pe).Text) Then
+                    If t.Text.EndsWith(" '") AndAlso t.Text.Substring(1).TrimEnd("'"c, " "c) <> "" AndAlso pe >= 0 AndAlso L(pe).Kind = TK.Op AndAlso {"=", "<>", "!="}.Contains(L(pe).Text) Then
                         L(i) = New Tok(TK.Str, L(i).Text.Substring(0, L(i).Text.Length - 1).TrimEnd(" "c) & "'")
                     End If
                 Case TK.Var
