@@ -1522,8 +1522,8 @@ Public Class frmRedemption
 
         mFoodInstrumentID = Convert.ToInt32(dgParticipants.Item(dgParticipants.CurrentCell.RowNumber, 0))
         mStatewicid = dgParticipants.Item(dgParticipants.CurrentCell.RowNumber, 2)
-        ' Column 8 is compared with the held receipt's BenefitNumber.
-        heldReciept = dgParticipants.Item(dgParticipants.CurrentCell.RowNumber, 8) ' check to see if the user has a reciept on hold
+        ' Column 0, the food instrument id, is compared with the held receipt's BenefitNumber.
+        heldReciept = dgParticipants.Item(dgParticipants.CurrentCell.RowNumber, 0) ' check to see if the user has a reciept on hold
 
         ' An empty column 5 means no initial is shown in the name.
         If dgParticipants.Item(dgParticipants.CurrentCell.RowNumber, 5).ToString = "" Then

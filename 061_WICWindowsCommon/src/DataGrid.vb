@@ -195,8 +195,9 @@ Public Sub SelectRow(ByVal row As Integer)
         Next
     End If
     ' The current row is set before highlighting so the binding position follows the selected
-    ' row.
-    Me.CurrentRowIndex = row
+    ' row. Only another row is set: Mono's grid tells of a current cell change when the row it
+    ' already has after a new data source is set again.
+    If CurrentRowIndex <> row Then Me.CurrentRowIndex = row
     ' MyBase, not Me: the Select overload below calls SelectRow, so Me.Select here would
     ' recurse without end. A row already selected is left as it is: Mono's grid repaints it
     ' again, and the repaint (DataGrid_Invalidated) would select it again without end.

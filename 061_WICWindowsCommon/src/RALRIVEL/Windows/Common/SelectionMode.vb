@@ -34,7 +34,7 @@ Public Enum SelectionMode
     CELL_SELECT = SingleSelect
     MultiRowSelect = MultiSelect
     ssMultiExtendedSelect = MultiSelect
-    [ReadOnly] = NoSelect
+    [ReadOnly] = SingleSelect
     Normal = SingleSelect
     NotSet = SingleSelect
     Row = SingleSelect
