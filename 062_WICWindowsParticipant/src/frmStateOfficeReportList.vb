@@ -517,12 +517,15 @@ Partial Public Class frmStateOfficeReportList
 #Region " Report list helpers "
 
     ''' <summary>
-    ''' The title and description of the state office variant of the mid-certification report,
+    ''' The titles and descriptions of the state office variants of the mid-certification and staff
+    ''' activity reports,
     ''' from the resource manager.
     ''' </summary>
     Private Sub GetReportStrings()
         MidCertificationAssessmentText = WIC.Common.ResourceManager.GetReportTitle(CrystalReportTypeEnum.CROneToOneParticipation)
         MidCertificationAssessmentSubItemText = WIC.Common.ResourceManager.GetReportDescription(CrystalReportTypeEnum.CROneToOneParticipation)
+        StaffActivityReportText = WIC.Common.ResourceManager.GetReportTitle(CrystalReportTypeEnum.StateOffice)
+        StaffActivityReportSubItemText = WIC.Common.ResourceManager.GetReportDescription(CrystalReportTypeEnum.StateOffice)
     End Sub
 
     ''' <summary>
