@@ -96,4 +96,25 @@ Public Class ReportEngineTests
         File.Delete(output)
     End Sub
 
+    ''' <summary>P8 (state office): the Participant High Risk summary (062 frmReportDialogAgencyClinicMonthYear) through its
+    ''' shipped definition: the month and each clinic's counts without and with an appointment are in the report.</summary>
+    <Fact>
+    Public Sub TheHighRiskSummaryReportHoldsTheMonthAndEachClinicsCounts()
+        Dim items As New WIC.Participant.ParticipantsHighRiskSummaryItems()
+        Dim item As New WIC.Participant.ParticipantsHighRiskSummaryItem()
+        item.AgencyID = "010" : item.ClinicID = "012" : item.ClinicName = "North Clinic" : item.ParticipantsWithAppointment = 1
+        items.Add(item)
+        Dim output As String = Path.Combine(Path.GetTempPath(), "wic-highrisk-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Dim definition As New WIC.Windows.Participant.ParticipantsHighRiskSummaryDefinition(items, New IReportParameter() {New ReportParameter("MonthYear", "December 2026")})
+        definition.ReportPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Reports", "HighRiskParticipantsSummaryReport.rpt")
+
+        Dim engine As New ReportEngine()
+        engine.CreateReport(definition, New PDFOutputSettings(output))
+
+        Dim text As String = File.ReadAllText(output)
+        Assert.Contains("MonthYear: December 2026", text)
+        Assert.Contains("North Clinic" & vbTab & "1" & vbTab & "0", text)
+        File.Delete(output)
+    End Sub
+
 End Class

@@ -2,7 +2,8 @@
 ' Operations.SystemService: the operations of SystemService that the manager serves under another name, written from
 ' their callers: the process control dates of the financial reports (038 FNS798Statement) are 022 SystemManager's
 ' GetProcessControlInformation; whether a clinic is online (IsClinicOnline, which Select Clinic and the start ask) is
-' what the agent's offline branch answers: not flagged offline in the database (SystemManager.ClinicIsOffline).
+' what the agent's offline branch answers: not flagged offline in the database (SystemManager.ClinicIsOffline); the
+' grantees (GetGrantee, which the report dialogs read as a dsGrantee's XML) are SystemManager's GetGrantee(dsGrantee).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -14,6 +15,10 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function IsClinicOnline(ByVal agencyId As String, ByVal serviceSiteId As String) As Boolean
             Return Not New WIC.Utilities.SystemManager().ClinicIsOffline(agencyId, serviceSiteId, True)
+        End Function
+
+        Public Function GetGrantee() As String
+            Return New WIC.Utilities.SystemManager().GetGrantee(New WIC.Utilities.dsGrantee()).GetXml()
         End Function
 
     End Class
