@@ -1924,23 +1924,6 @@ CREATE TABLE V_CASELOAD_ASSIGNED_COMP_REPORTED (
     PARTICIPATIONCYM decimal(18,2) NULL
 );
 
--- V_CLINIC_ACTIVITY (a view in the product; a table here): Mapping/ClinicActivityListItemMapping.vb
-CREATE TABLE V_CLINIC_ACTIVITY (
-    AGENCYID varchar(3) NULL,
-    AGENCYNAME varchar(50) NULL,
-    SERVICESITEID varchar(3) NULL,
-    SERVICESITENAME varchar(50) NULL,
-    FOODBENEFITCNT int NULL,
-    NEWCERTCNT int NULL,
-    SUBCERTCNT int NULL,
-    EDUCNT int NULL,
-    TERMCNT int NULL,
-    ACTUALPARTCNT int NULL,
-    TRANFERINCNT int NULL,
-    TRANFEROUTCNT int NULL,
-    CYM int NULL
-);
-
 -- V_CLINIC_WICSTATUS_BASE_CASELOAD: 044 Mapping/ClinicCaseLoadListItemMapping.vb (ParticipantManager.GetClinicCaseLoadListItems,
 -- 060 Assigned Caseload). In the product a view: each clinic (SERVICESITE) with the caseload assigned to it
 -- (ASSIGNEDCASELOADSS) and its part by WIC category (STATUSASSIGNEDCASELOADSS: P, C, I, N, B), 0 where none is kept;
@@ -11582,6 +11565,42 @@ FROM (SELECT DISTINCT A.AGENCYID AS  AGENCYID, A.NAME As AGENCYNAME, SS.SERVICES
  AND 	FIS.SERVICESITEID=''{CLINICID}'') P
 GROUP BY P.AGENCYID, P.AGENCYNAME, P.ClinicID, P.ClinicName, P.FORMULA
 ORDER BY P.AGENCYID, P.ClinicID, P.FORMULA' AS SQLTEXT;
+
+-- V_CLINIC_ACTIVITY: 044 Mapping/ClinicActivityListItemMapping.vb (CaseLoadManager.GetClinicActivityItems) and the Clinic
+-- Activity report's procedures (uspClinicActivity_Select, uspClinicActivitySTATE_Select; their F, N, S, E, T, TI, TO
+-- and A columns are these counts in the mapping's order, A last). Each clinic's activity in a month (CYM, CCYYMM):
+-- the food benefits (food instruments) issued there, the certifications started there that are a participant's first
+-- (new) or follow an earlier one (subsequent), the education contacts of its members, the certifications ended
+-- (CERTTERMDATE) there, the participants reported participating (CASELOADCOUNT RPTEDTHISMONTH, each once), and the
+-- transfers (TRANSFERHISTORY) into and out of it.
+CREATE VIEW V_CLINIC_ACTIVITY AS
+SELECT e.AGENCYID AS AGENCYID, a.NAME AS AGENCYNAME, e.SERVICESITEID AS SERVICESITEID, s.SERVICESITENAME AS SERVICESITENAME,
+       SUM(e.FLAG = 'F') AS FOODBENEFITCNT, SUM(e.FLAG = 'N') AS NEWCERTCNT, SUM(e.FLAG = 'S') AS SUBCERTCNT,
+       SUM(e.FLAG = 'E') AS EDUCNT, SUM(e.FLAG = 'T') AS TERMCNT, SUM(e.FLAG = 'A') AS ACTUALPARTCNT,
+       SUM(e.FLAG = 'TI') AS TRANFERINCNT, SUM(e.FLAG = 'TO') AS TRANFEROUTCNT, e.CYM AS CYM
+FROM (
+    SELECT fs.AGENCYID, fs.SERVICESITEID, 'F' AS FLAG, CAST(strftime('%Y%m', fs.ISSUEDDATE) AS int) AS CYM
+    FROM FOODINSTRUMENT fi JOIN FOODINSTRUMENTSET fs ON fs.FOODINSTRUMENTSETID = fi.FOODINSTRUMENTSETID
+    UNION ALL
+    SELECT c.AGENCYID, c.SERVICESITEID,
+           CASE WHEN EXISTS (SELECT 1 FROM CERTCONTACT p WHERE p.STATEWICID = c.STATEWICID AND p.CERTSTARTDATE < c.CERTSTARTDATE) THEN 'S' ELSE 'N' END,
+           CAST(strftime('%Y%m', c.CERTSTARTDATE) AS int)
+    FROM CERTCONTACT c
+    UNION ALL
+    SELECT m.AGENCYID, m.SERVICESITEID, 'E', CAST(strftime('%Y%m', ec.CONTACTDATE) AS int)
+    FROM EDUCATIONCONTACT ec JOIN MEMBER m ON m.STATEWICID = ec.STATEWICID
+    UNION ALL
+    SELECT c.AGENCYID, c.SERVICESITEID, 'T', CAST(strftime('%Y%m', c.CERTTERMDATE) AS int) FROM CERTCONTACT c WHERE c.CERTTERMDATE IS NOT NULL
+    UNION ALL
+    SELECT cc.AGENCYID, cc.SERVICESITEID, 'A', cc.PARTICIPATIONCYM
+    FROM (SELECT DISTINCT AGENCYID, SERVICESITEID, PARTICIPATIONCYM, STATEWICID FROM CASELOADCOUNT WHERE RPTEDTHISMONTH = 'Y') cc
+    UNION ALL
+    SELECT t.TOAGENCYID, t.TOSERVICESITEID, 'TI', CAST(strftime('%Y%m', t.EFFECTIVEDATE) AS int) FROM TRANSFERHISTORY t
+    UNION ALL
+    SELECT t.FROMAGENCYID, t.FROMSERVICESITEID, 'TO', CAST(strftime('%Y%m', t.EFFECTIVEDATE) AS int) FROM TRANSFERHISTORY t) e
+JOIN AGENCY a ON a.AGENCYID = e.AGENCYID
+JOIN SERVICESITE s ON s.AGENCYID = e.AGENCYID AND s.SERVICESITEID = e.SERVICESITEID
+GROUP BY e.AGENCYID, a.NAME, e.SERVICESITEID, s.SERVICESITENAME, e.CYM;
 
 -- V_PARTICIPANT_HIGHRISK: the query texts of the high-risk participant lists (055 ParticipantManager). SQLTEXT1
 -- (GetNonAppointmentHighRiskParticipants fills {AGENCYID} and {CLINICID}, one clinic a run): the clinic's members whose

@@ -5,7 +5,8 @@
 ''' its state summary (V_PARTICIPANT_HIGHRISK's SQLTEXT2),
 ''' Peer Counselor Contact Pending - Breastfeeding and Frequency - Prenatal (GetPCContactPendingBf, GetPCContactFreqPn), the
 ''' folder's EBT shopping list (GetEbtIssuance, its text parameters sent as NVarChar), the state office's Redeemed
-''' and Reported Participation WIC - Monthly Unduplicated (uspRedeem/uspRptdParticipationWicUnduplicated_Select).
+''' and Reported Participation WIC - Monthly Unduplicated (uspRedeem/uspRptdParticipationWicUnduplicated_Select), its Clinic
+''' Activity (uspClinicActivity_Select and its STATE totals over V_CLINIC_ACTIVITY).
 ''' </summary>
 Public Class ParticipantReportJobTests
     Inherits ClinicJobTestBase
@@ -133,6 +134,27 @@ Public Class ParticipantReportJobTests
         Assert.Equal({"1:0"}, ds.rptdParticipationWicUnDupli.Select(Function(r) r.NOVCnt & ":" & r.DECCnt))
         ds = New WIC.CaseloadMgmt.rptdParticipationWicUnDupli(New WIC.CaseloadMgmt.dsrptdParticipationWicUnDupli).LoadRptdParticipationWicUnDuplicated(12, 2026, True)
         Assert.Equal({"1:1"}, ds.rptdParticipationWicUnDupli.Select(Function(r) r.NOVCnt & ":" & r.DECCnt))
+    End Sub
+
+    <Fact>
+    Public Sub ClinicActivityCountsEachMeasureOfTheClinicInItsMonth()
+        AddHousehold("10000081")
+        AddMember("20000081", "10000081", "Wyn", New Date(2000, 1, 1), "P")
+        Exec("UPDATE MEMBER SET SERVICESITEID = '012' WHERE STATEWICID = '20000081'")
+        For Each cert In {(81, "'2025-11-05'", "NULL"), (82, "'2025-12-03'", "'2025-12-10'")}
+            Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTTERMDATE, AGENCYID, SERVICESITEID) VALUES ({0}, '20000081', {1}, {2}, '010', '012')", cert.Item1, cert.Item2, cert.Item3)
+        Next
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE) VALUES (81, '20000081', '010', '012', '2025-12-03')")
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID) VALUES (81, 81), (82, 81)")
+        Exec("INSERT INTO EDUCATIONCONTACT (STATEWICID, CONTACTDATE, CONTACTMETHOD, CONTACTTYPE) VALUES ('20000081', '2025-12-03', 'I', 'I')")
+        Exec("INSERT INTO TRANSFERHISTORY (STATEWICID, EFFECTIVEDATE, EFFECTIVETIME, FROMAGENCYID, FROMSERVICESITEID, TOAGENCYID, TOSERVICESITEID) VALUES ('20000081', '2025-12-10', '10:00', '010', '012', '010', '011')")
+        For Each program In {"0", "1"}
+            Exec("INSERT INTO CASELOADCOUNT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, AGENCYID, SERVICESITEID, RPTEDTHISMONTH) VALUES (202512, '20000081', '{0}', '010', '012', 'Y')", program)
+        Next
+        Dim ds = New WIC.CaseloadMgmt.ClinicActivity(New WIC.CaseloadMgmt.dsClinicActivity).LoadClinicActivity(12, 2025)
+        Assert.Equal({"F:0:2", "N:1:0", "S:0:1", "E:0:1", "T:0:1", "TI:0:0", "TO:0:1", "A:0:1"},
+                     ds.ClinicActivity.Where(Function(r) r.SERVICESITEID = "012").Select(Function(r) r.FLAG & ":" & r.NOV & ":" & r.DECC))
+        Assert.Equal(1, ds.StateClinicActivity(0).TIDec)
     End Sub
 
 End Class
