@@ -196,7 +196,9 @@ Public Sub SelectRow(ByVal row As Integer)
     End If
     ' The current row is set before highlighting so the binding position follows the selected
     ' row.
-    Me.CurrentRowIndex = row
+    ' Mono's grid sets its current cell even for the row it is on, which it refuses before its handle is made (a grid on a
+    ' tab page not yet shown): the row current already stays.
+    If Me.CurrentRowIndex <> row Then Me.CurrentRowIndex = row
     ' MyBase, not Me: the Select overload below calls SelectRow, so Me.Select here would
     ' recurse without end. A row already selected is left as it is: Mono's grid repaints it
     ' again, and the repaint (DataGrid_Invalidated) would select it again without end.
