@@ -45,6 +45,7 @@ Namespace Global.WicServicesStandIn
         ''' </summary>
         Private Shared ReadOnly Renamed As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
             {"ParticipantServices.GetHighRiskPartcipants", "GetHighRiskParticipants"},
+            {"ParticipantServices.GetPotentialDuplicateParticipantsByKey", "GetPotentialDuplicateParticipants"},
             {"ParticipantServices.GetHighRiskPartcipantsSummary", "GetHighRiskParticipantsSummary"},
             {"ParticipantServices.CreatePseudoCertification", "CreatePsuedoCertification"},
             {"ParticipantServices.GetPregnancyByStatewicid", "GetPostpartumByStatewicid"},
