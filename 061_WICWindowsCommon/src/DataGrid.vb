@@ -196,7 +196,8 @@ Public Sub SelectRow(ByVal row As Integer)
     End If
     ' The current row is set before highlighting so the binding position follows the selected
     ' row. Only another row is set: Mono's grid tells of a current cell change when the row it
-    ' already has after a new data source is set again.
+    ' already has after a new data source is set again, and refuses to set it before its handle
+    ' is made (a grid on a tab page not yet shown).
     If CurrentRowIndex <> row Then Me.CurrentRowIndex = row
     ' MyBase, not Me: the Select overload below calls SelectRow, so Me.Select here would
     ' recurse without end. A row already selected is left as it is: Mono's grid repaints it
