@@ -1429,11 +1429,13 @@ Public Class EditableDataGridView
     ''' empty list ending the first, still without the values the UserAddedRow handler gives it), shows no new row below
     ''' it (a cell of it left ended the row and added yet another) and shows it twice once it is ended: the row is added
     ''' once and ended with the values the handler gives it, and its second showing, last, is the new row below it. Mono
-    ''' raises no DefaultValuesNeeded: the row added takes its defaults here.
+    ''' raises no DefaultValuesNeeded: the row added takes its defaults here. Mono drops the current cell with the new row
+    ''' it replaces and moves to the first column of the row added: the cell entered (the one clicked) is made current again.
     ''' </summary>
     Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
         If mAddingRow Then Exit Sub
         mAddingRow = True
+        Dim entered As Integer = Me.CurrentCellAddress.X
         Try
             MyBase.OnUserAddedRow(e)
             OnDefaultValuesNeeded(New DataGridViewRowEventArgs(Me.CurrentRow))
@@ -1446,6 +1448,7 @@ Public Class EditableDataGridView
                     GetType(DataGridView).GetField("editing_row", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Me, Me.Rows(Me.Rows.Count - 1))
                 End If
             End If
+            If entered >= 0 AndAlso Me.CurrentCell IsNot Nothing AndAlso Me.CurrentCellAddress.X <> entered Then Me.CurrentCell = Me(entered, Me.CurrentCellAddress.Y)
         Catch ex As Exception
             HandleException(ex)
         Finally

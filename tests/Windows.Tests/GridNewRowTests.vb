@@ -57,6 +57,23 @@ Public Class GridNewRowTests
     End Sub
 
     <Fact>
+    Public Sub ThePriorityCellClickedInTheNewRowStaysCurrentAsTheRowIsAdded()
+        Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable()
+            table.Columns.Add("Active", GetType(String))
+            table.Columns.Add("Priority", GetType(String))
+            grid.Columns.Add(New DataGridViewCheckBoxColumn With {.Name = "Active", .DataPropertyName = "Active", .TrueValue = "Y", .FalseValue = "N"})
+            grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "Priority", .DataPropertyName = "Priority"})
+            form.Controls.Add(grid)
+            grid.DataSource = table
+            form.Show()
+
+            grid.CurrentCell = grid(1, grid.NewRowIndex)
+
+            Assert.Equal(New System.Drawing.Point(1, 0), grid.CurrentCellAddress)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ACellMovedToInTheRowBeingEditedIsEditedOnEnter()
         Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable()
             table.Columns.Add("Benefit", GetType(String))
