@@ -23,4 +23,31 @@ Public Class ComboBoxCellTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TheWindowIsToldOfTheEndOfTheEditAsAnItemIsChosen()
+        Using form As New DRALENIA.BPDS.Windows.Forms.Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable(), items As New DataTable()
+            items.Columns.Add("ID", GetType(Integer))
+            items.Columns.Add("Text")
+            items.Rows.Add(201, "Milk, 1 gallon")
+            items.Rows.Add(205, "Milk, half gallon")
+            table.Columns.Add("ParentID", GetType(Integer))
+            table.Rows.Add(201)
+            grid.AllowUserToAddRows = False
+            grid.Columns.Add(New DataGridViewComboBoxColumn With {.Name = "ParentID", .DataPropertyName = "ParentID", .DataSource = items, .ValueMember = "ID", .DisplayMember = "Text"})
+            Dim ended As Object = Nothing
+            AddHandler grid.CellEndEdit, Sub(sender, e) ended = grid(e.ColumnIndex, e.RowIndex).Value
+            form.Controls.Add(grid)
+            grid.DataSource = table
+            form.Show()
+
+            grid.CurrentCell = grid(0, 0)
+            grid.BeginEdit(True)
+            Dim editor As ComboBox = DirectCast(grid.EditingControl, ComboBox)
+            editor.SelectedIndex = 1
+            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(editor, {EventArgs.Empty})
+
+            Assert.Equal(205, ended)
+        End Using
+    End Sub
+
 End Class

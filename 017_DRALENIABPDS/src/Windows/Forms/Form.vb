@@ -935,7 +935,8 @@ Public Class Form
     End Sub
     ''' <summary>
     ''' Mono commits a combo box cell's text, which a column of ids of another type (a number) does not take, so the cell
-    ''' stayed in edit: the value of the item chosen is kept at once and the edit ended, keys going to the grid again.
+    ''' stayed in edit: the value of the item chosen is kept at once and the edit ended, keys going to the grid again. Mono's
+    ''' CancelEdit tells no end of the edit: the grid and its window are told of it as of a choice committed.
     ''' </summary>
     Private Sub ComboBoxEditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
         If Not TypeOf e.Control Is DataGridViewComboBoxEditingControl Then Exit Sub
@@ -948,6 +949,7 @@ Public Class Form
         If editor.DataSource Is Nothing OrElse String.IsNullOrEmpty(editor.ValueMember) OrElse editor.SelectedValue Is Nothing OrElse grid.CurrentCellAddress.Y = grid.NewRowIndex Then Exit Sub
         grid.CurrentCell.Value = editor.SelectedValue
         grid.CancelEdit()
+        GetType(DataGridView).GetMethod("OnCellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(grid.CurrentCellAddress.X, grid.CurrentCellAddress.Y)})
         grid.Focus()
     End Sub
     Private Sub ComboBoxCellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
