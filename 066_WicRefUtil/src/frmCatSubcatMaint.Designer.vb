@@ -26,7 +26,7 @@ Partial Class frmCatSubcatMaint
         Me.btnSave = New System.Windows.Forms.Button
         Me.cboCategory = New System.Windows.Forms.ComboBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.dgvSubcategories = New System.Windows.Forms.DataGridView
+        Me.dgvSubcategories = New WIC.Windows.Common.EditableDataGridView
         Me.btnAddCategory = New System.Windows.Forms.Button
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
         CType(Me.dgvSubcategories, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -115,7 +115,7 @@ Partial Class frmCatSubcatMaint
     Friend WithEvents btnSave As System.Windows.Forms.Button
     Friend WithEvents cboCategory As System.Windows.Forms.ComboBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents dgvSubcategories As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvSubcategories As WIC.Windows.Common.EditableDataGridView
     Friend WithEvents btnAddCategory As System.Windows.Forms.Button
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
 End Class

@@ -71,4 +71,19 @@ Public Class ReferenceUtilityJobTests
         Assert.Equal(1, CInt(kinds.Rows.Cast(Of DataRow)().Single()("WholesalerType")))
     End Sub
 
+    <Fact>
+    Public Sub ASubcategoryTypedIntoTheNewRowIsAddedOnceUnderTheCategoryWithTheNextNumber()
+        ' As the category/subcategory window (U1) adds one: a description typed into the grid's new row under 01 Milk.
+        Using form As New WicRefUtil.frmCatSubcatMaint()
+            form.Show()
+            Dim grid As System.Windows.Forms.DataGridView = CType(form.GetType().GetProperty("dgvSubcategories", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), System.Windows.Forms.DataGridView)
+            grid.CurrentCell = grid("SubcatDescription", grid.NewRowIndex)
+            grid.CurrentCell.Value = "Milk, lowfat"
+            grid.CurrentCell = grid("SubcatDescription", 0)
+
+            Dim added As IEnumerable(Of DataRow) = CType(grid.DataSource, DataView).Table.Select("Flag = 'I'")
+            Assert.Equal({"01 001 Milk, lowfat"}, added.Select(Function(row) row("Cat") & " " & row("Subcat") & " " & row("SubcatDescription")))
+        End Using
+    End Sub
+
 End Class
