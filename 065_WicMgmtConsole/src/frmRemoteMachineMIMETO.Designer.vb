@@ -79,7 +79,7 @@ Partial Class frmRemoteMachineMIMETO
         Me.lblMachineID.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblMachineID.Location = New System.Drawing.Point(99, 19)
         Me.lblMachineID.Name = "lblMachineID"
-        Me.lblMachineID.Size = New System.Drawing.Size(71, 13)
+        Me.lblMachineID.Size = New System.Drawing.Size(71, 14)
         Me.lblMachineID.TabIndex = 0
         Me.lblMachineID.Text = "Machine ID"
         Me.lblMachineID.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -89,7 +89,7 @@ Partial Class frmRemoteMachineMIMETO
         Me.Label1.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.Label1.Location = New System.Drawing.Point(110, 41)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(60, 13)
+        Me.Label1.Size = New System.Drawing.Size(60, 14)
         Me.Label1.TabIndex = 2
         Me.Label1.Text = "Description"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -140,7 +140,7 @@ Partial Class frmRemoteMachineMIMETO
         Me.Label4.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.Label4.Location = New System.Drawing.Point(89, 108)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(81, 13)
+        Me.Label4.Size = New System.Drawing.Size(81, 14)
         Me.Label4.TabIndex = 8
         Me.Label4.Text = "Approved"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
