@@ -24,14 +24,14 @@ Public Class ComboBoxCellTests
     End Sub
 
     <Fact>
-    Public Sub TheWindowIsToldOfTheEndOfTheEditAsAnItemIsChosen()
+    Public Sub TheWindowIsToldOfTheEndOfTheEditAsAnItemIsChosenAndTheRowIsChanged()
         Using form As New DRALENIA.BPDS.Windows.Forms.Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable(), items As New DataTable()
             items.Columns.Add("ID", GetType(Integer))
             items.Columns.Add("Text")
             items.Rows.Add(201, "Milk, 1 gallon")
             items.Rows.Add(205, "Milk, half gallon")
             table.Columns.Add("ParentID", GetType(Integer))
-            table.Rows.Add(201)
+            table.Rows.Add(201).AcceptChanges()
             grid.AllowUserToAddRows = False
             grid.Columns.Add(New DataGridViewComboBoxColumn With {.Name = "ParentID", .DataPropertyName = "ParentID", .DataSource = items, .ValueMember = "ID", .DisplayMember = "Text"})
             Dim ended As Object = Nothing
@@ -47,6 +47,7 @@ Public Class ComboBoxCellTests
             GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(editor, {EventArgs.Empty})
 
             Assert.Equal(205, ended)
+            Assert.Equal(205, table.GetChanges().Rows(0)("ParentID"))
         End Using
     End Sub
 

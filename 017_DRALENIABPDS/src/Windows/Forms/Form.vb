@@ -936,7 +936,9 @@ Public Class Form
     ''' <summary>
     ''' Mono commits a combo box cell's text, which a column of ids of another type (a number) does not take, so the cell
     ''' stayed in edit: the value of the item chosen is kept at once and the edit ended, keys going to the grid again. Mono's
-    ''' CancelEdit tells no end of the edit: the grid and its window are told of it as of a choice committed.
+    ''' CancelEdit tells no end of the edit: the grid and its window are told of it as of a choice committed. Mono's
+    ''' IsCurrentRowDirty is never set, so a window ending the row's edit at the end of a cell's did not: the bound row
+    ''' chosen for is ended, changed.
     ''' </summary>
     Private Sub ComboBoxEditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
         If Not TypeOf e.Control Is DataGridViewComboBoxEditingControl Then Exit Sub
@@ -949,6 +951,7 @@ Public Class Form
         If editor.DataSource Is Nothing OrElse String.IsNullOrEmpty(editor.ValueMember) OrElse editor.SelectedValue Is Nothing OrElse grid.CurrentCellAddress.Y = grid.NewRowIndex Then Exit Sub
         grid.CurrentCell.Value = editor.SelectedValue
         grid.CancelEdit()
+        If TypeOf grid.CurrentRow.DataBoundItem Is System.ComponentModel.IEditableObject Then DirectCast(grid.CurrentRow.DataBoundItem, System.ComponentModel.IEditableObject).EndEdit()
         GetType(DataGridView).GetMethod("OnCellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(grid.CurrentCellAddress.X, grid.CurrentCellAddress.Y)})
         grid.Focus()
     End Sub
