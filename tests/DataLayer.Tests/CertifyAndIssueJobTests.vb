@@ -116,6 +116,22 @@ Public Class CertifyJobTests
         Assert.Equal(1, saved.AnthropContacts.Count)
     End Sub
 
+    ''' <summary>The Certification History tab lists an ended certification with its guided-script steps (uspCERTIFICATIONHISTORY_SELECT); one in progress is not listed.</summary>
+    <Fact>
+    Public Sub TheCertificationHistoryListsAnEndedCertificationWithItsSteps()
+        AddHousehold("10000021")
+        AddMember("20000021", "10000021", "Ann", Today.AddYears(-30), "P")
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTENDDATE, CERTWICSTATUS, CREATEUSERID) VALUES (21, '20000021', '2026-01-05', '2026-07-31', 'P', 'clinic1'), (22, '20000021', '{0:yyyy-MM-dd}', NULL, 'P', 'clinic1')", Today)
+        Exec("INSERT INTO CertHistory (CertHistoryID, CertificationID, CertStepID, StepAcknowledged) VALUES (21, 21, '1', 'Y'), (22, 21, '3', 'N')")
+
+        Dim history = Instance.ParticipantServicesAgent().GetCertificationHistory("20000021").CertificationHistory
+
+        Assert.Equal(1, history.Rows.Count)
+        Assert.Equal("Certification 01/05/2026 - 07/31/2026 Pregnant", history.Rows(0)("CERTHISTORYLINE"))
+        Assert.Equal("Demographics: done", history.Rows(0)("DEMOLINE"))
+        Assert.Equal("Health Information: not done", history.Rows(0)("HEALTHINFOLINE"))
+    End Sub
+
 End Class
 
 ''' <summary>
