@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmCPAFollowup
     Inherits DRALENIA.BPDS.Windows.Forms.Form
 
