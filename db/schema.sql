@@ -7085,13 +7085,11 @@ CREATE TABLE V_CERTIFICATION_INELIGIBILITY_NOTICES (
     MiddleInitial varchar(1) NULL
 );
 
--- V_CERT_SUMMARY (a view in the product; a table here): Mapping/CertificationSummaryListItemMapping.vb
-CREATE TABLE V_CERT_SUMMARY (
-    CERTIFICATIONID int NULL,
-    STARTDATE datetime NULL,
-    ENDDATE datetime NULL,
-    CERTEFFECTIVEDATE datetime NULL
-);
+-- V_CERT_SUMMARY: Mapping/CertificationSummaryListItemMapping.vb (055 ParticipantManager.GetCertificationSummaryListItems,
+-- searched by the member's state WIC id: Print Participant Summary's certification periods). A view: each
+-- certification of the member with its start, end and effective dates.
+CREATE VIEW V_CERT_SUMMARY AS
+SELECT CERTIFICATIONID, STATEWICID, CERTSTARTDATE AS STARTDATE, CERTENDDATE AS ENDDATE, CERTEFFECTIVEDATE FROM CERTCONTACT;
 
 -- V_CHECKPICKUPLISTITEMS (a view in the product; a table here): Mapping/Mappings.vb
 CREATE TABLE V_CHECKPICKUPLISTITEMS (
@@ -7401,27 +7399,18 @@ CREATE TABLE V_PARTICIPANTINSURANCES (
     TOTN int NULL
 );
 
--- V_PARTICIPANTSUMMARY (a view in the product; a table here): Mapping/ParticipantSummaryListItemMapping.vb
-CREATE TABLE V_PARTICIPANTSUMMARY (
-    STATEWICID varchar(8) NULL,
-    HOUSEHOLDID varchar(8) NULL,
-    LASTNAME varchar(25) NULL,
-    FIRSTNAME varchar(20) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    DATEOFBIRTH datetime NULL,
-    CERTSTARTDATE datetime NULL,
-    CERTEFFECTIVEDATE datetime NULL,
-    CERTENDDATE datetime NULL,
-    MailADDRESS varchar(50) NULL,
-    MailState varchar(2) NULL,
-    MailZip varchar(9) NULL,
-    MailCity varchar(30) NULL,
-    CountyCd varchar(3) NULL,
-    Telephone1 varchar(10) NULL,
-    AltAuthRepname varchar(48) NULL,
-    Description varchar(20) NULL,
-    CertAssignedPriority varchar(1) NULL
-);
+-- V_PARTICIPANTSUMMARY: Mapping/ParticipantSummaryListItemMapping.vb (Print Participant Summary, searched by the member
+-- and the certification's start and end dates). A view: each certification of the member with her name, birth date,
+-- the household's mailing address, county and first telephone, the alternate representative, the certification's
+-- WIC category and priority.
+CREATE VIEW V_PARTICIPANTSUMMARY AS
+SELECT m.STATEWICID, m.HOUSEHOLDID, m.LASTNAME, m.FIRSTNAME, m.MIDDLEINITIAL, m.DATEOFBIRTH, c.CERTSTARTDATE,
+       c.CERTEFFECTIVEDATE, c.CERTENDDATE, h.MAILADDRESS AS MailADDRESS, h.MAILSTATE AS MailState, h.MAILZIP AS MailZip,
+       h.MAILCITY AS MailCity, h.COUNTYCD AS CountyCd, h.TELEPHONE1 AS Telephone1,
+       TRIM(IFNULL(h.ALTREP1FIRSTNAME, '') || ' ' || IFNULL(h.ALTREP1LASTNAME, '')) AS AltAuthRepname,
+       w.Description AS Description, c.CERTASSIGNEDPRIORITY AS CertAssignedPriority
+FROM MEMBER m JOIN CERTCONTACT c ON c.STATEWICID = m.STATEWICID JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN WICSTATUS w ON w.WICSTATUS = c.CERTWICSTATUS;
 
 -- V_PARTICIPANTSUMMARY_FOODINSTRUMENTS (a view in the product; a table here): Mapping/PrtFoodInstrumentListItemMapping.vb
 CREATE TABLE V_PARTICIPANTSUMMARY_FOODINSTRUMENTS (
@@ -7431,14 +7420,11 @@ CREATE TABLE V_PARTICIPANTSUMMARY_FOODINSTRUMENTS (
     FirstUseDate datetime NULL
 );
 
--- V_PARTICIPANTSUMMARY_FOODPACKAGE (a view in the product; a table here): Mapping/PrtFoodPackageListItemMapping.vb
-CREATE TABLE V_PARTICIPANTSUMMARY_FOODPACKAGE (
-    STATEWICID varchar(8) NULL,
-    PrescriptionDate datetime NULL,
-    Description varchar(60) NULL,
-    UNITOFMEASURE varchar(3) NULL,
-    ITEMQUANTITY int NULL
-);
+-- V_PARTICIPANTSUMMARY_FOODPACKAGE: Mapping/PrtFoodPackageListItemMapping.vb (Print Participant Summary, by member and
+-- prescription dates). A view: each item of the member's food prescriptions with its food item's description and unit.
+CREATE VIEW V_PARTICIPANTSUMMARY_FOODPACKAGE AS
+SELECT i.STATEWICID, i.PRESCRIPTIONDATE AS PrescriptionDate, f.DESCRIPTION AS Description, f.UNITOFMEASURE, i.ITEMQUANTITY
+FROM FOODPRESCRIPTIONITEM i LEFT JOIN FOODITEM f ON f.FOODITEMID = i.FOODITEMID;
 
 -- V_PARTICIPANTSUMMARY_GROUP_EDUCATION_TOPICS (a view in the product; a table here): Mapping/PrtGeTopicListItemMapping.vb
 CREATE TABLE V_PARTICIPANTSUMMARY_GROUP_EDUCATION_TOPICS (
@@ -7472,16 +7458,13 @@ CREATE TABLE V_PARTICIPANTSUMMARY_HEIGHT_WEIGHT_BLOOD (
     BMIPercentage varchar(20) NULL
 );
 
--- V_PARTICIPANTSUMMARY_RISKFACTORS (a view in the product; a table here): Mapping/PrtRiskFactorListItemMapping.vb
-CREATE TABLE V_PARTICIPANTSUMMARY_RISKFACTORS (
-    STATEWICID varchar(8) NULL,
-    RiskFactorId varchar(6) NULL,
-    WicStatus varchar(1) NULL,
-    CERTSTARTDATE datetime NULL,
-    CERTEFFECTIVEDATE datetime NULL,
-    CERTENDDATE datetime NULL,
-    Description varchar(60) NULL
-);
+-- V_PARTICIPANTSUMMARY_RISKFACTORS: Mapping/PrtRiskFactorListItemMapping.vb (Print Participant Summary, by member). A
+-- view: each risk factor assigned at the member's certifications with the certification's dates and the risk factor's
+-- description for its WIC category.
+CREATE VIEW V_PARTICIPANTSUMMARY_RISKFACTORS AS
+SELECT c.STATEWICID, r.RISKFACTORID AS RiskFactorId, r.WICSTATUS AS WicStatus, c.CERTSTARTDATE, c.CERTEFFECTIVEDATE,
+       c.CERTENDDATE, (SELECT MIN(x.DESCRIPTION) FROM RISKFACTORREFERENCE x WHERE x.RISKFACTORID = r.RISKFACTORID) AS Description
+FROM RISKFACTOR r JOIN CERTCONTACT c ON c.CERTIFICATIONID = r.CERTIFICATIONID;
 
 -- V_PARTICIPANT_INVESTIGATION_RESULTS: Mapping/InvestigationResultListItemMapping.vb (ParticipantManager
 -- .GetInvestigationResults by the first participant's WIC ID; 062 frmInvestigationResults, Duplicate Participant

@@ -132,6 +132,22 @@ Public Class CertifyJobTests
         Assert.Equal("Health Information: not done", history.Rows(0)("HEALTHINFOLINE"))
     End Sub
 
+    ''' <summary>Print Participant Summary (F1) finds her certification period and prints her name and risk factors (V_CERT_SUMMARY, V_PARTICIPANTSUMMARY, V_PARTICIPANTSUMMARY_RISKFACTORS).</summary>
+    <Fact>
+    Public Sub TheParticipantSummaryHoldsHerCertificationAndRiskFactors()
+        AddHousehold("10000031")
+        AddMember("20000031", "10000031", "Ann", Today.AddYears(-30), "P")
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTWICSTATUS, CERTASSIGNEDPRIORITY) VALUES (31, '20000031', '2026-01-05', '2026-01-05', '2026-07-31', 'P', '1')")
+        Exec("INSERT INTO RISKFACTOR (CERTIFICATIONID, RISKFACTORID, WICSTATUS) VALUES (31, '201', 'P')")
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        Dim period = agent.GetCertificationSummaryListItems("20000031").Cast(Of CertificationSummaryListItem)().Single()
+        Dim summary = agent.GetParticipantSummaryInfo(period.StartDate, period.EndDate, "20000031", period.CertEffectiveDate)
+
+        Assert.Equal("Lee", summary.ParticipantSummaryListItems.Cast(Of ParticipantSummaryListItem)().Single().LastName)
+        Assert.Equal("201", summary.PrtRiskFactorListItems.Cast(Of PrtRiskFactorListItem)().Single().RiskFactorId)
+    End Sub
+
 End Class
 
 ''' <summary>
