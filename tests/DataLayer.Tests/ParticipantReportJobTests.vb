@@ -6,7 +6,8 @@
 ''' Peer Counselor Contact Pending - Breastfeeding and Frequency - Prenatal (GetPCContactPendingBf, GetPCContactFreqPn), the
 ''' folder's EBT shopping list (GetEbtIssuance, its text parameters sent as NVarChar), the state office's Redeemed
 ''' and Reported Participation WIC - Monthly Unduplicated (uspRedeem/uspRptdParticipationWicUnduplicated_Select), its Clinic
-''' Activity (uspClinicActivity_Select and its STATE totals over V_CLINIC_ACTIVITY).
+''' Activity (uspClinicActivity_Select and its STATE totals over V_CLINIC_ACTIVITY), its Staff Activity (the query texts of
+''' V_STAFFACTIVITY and V_STAFFACTIVITY_STATEWIDE) and Breastfeeding Summary (GetBFSummary).
 ''' </summary>
 Public Class ParticipantReportJobTests
     Inherits ClinicJobTestBase
@@ -155,6 +156,34 @@ Public Class ParticipantReportJobTests
         Assert.Equal({"F:0:2", "N:1:0", "S:0:1", "E:0:1", "T:0:1", "TI:0:0", "TO:0:1", "A:0:1"},
                      ds.ClinicActivity.Where(Function(r) r.SERVICESITEID = "012").Select(Function(r) r.FLAG & ":" & r.NOV & ":" & r.DECC))
         Assert.Equal(1, ds.StateClinicActivity(0).TIDec)
+    End Sub
+
+    <Fact>
+    Public Sub StaffActivityCountsTheUsersWorkInTheMonthForTheClinicAndStatewide()
+        AddHousehold("10000091")
+        AddMember("20000091", "10000091", "Uma", New Date(2023, 1, 1), "C")
+        For Each contact In {"2025-03-04", "2025-04-01"}
+            Exec("INSERT INTO EDUCATIONCONTACT (STATEWICID, CONTACTDATE, CONTACTMETHOD, CONTACTTYPE, CREATEUSERID) VALUES ('20000091', '{0}', 'I', 'I', 'clinic1')", contact)
+        Next
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, AGENCYID, SERVICESITEID, CREATEUSERID) VALUES (91, '20000091', '2025-03-04', '010', '011', 'clinic1')")
+        Dim manager As New WIC.Participant.ParticipantManager()
+        For Each run In {(StateOfficeReportEnum.SELECTEDCLINIC, "clinic1:011:1:1"), (StateOfficeReportEnum.STATE, "clinic1::1:1")}
+            Dim rows = manager.GetStaffActivityReportData(3, 2025, run.Item1, "011", "010").Tables("StaffActivity_ttx").Rows.Cast(Of DataRow)()
+            Assert.Equal({run.Item2}, rows.Select(Function(r) r("UserId") & ":" & r("ServiceSiteId") & ":" & r("NUTRITIONEDUCATIONCONTACT") & ":" & r("CERTSDONE")))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub BreastfeedingSummaryCountsTheClinicsInfantsAndTheBreastfedShares()
+        AddHousehold("10000092")
+        For Each infant In {("20000092", "Y", "1"), ("20000093", "N", "4")}
+            AddMember(infant.Item1, "10000092", "Ivy", New Date(2025, 1, 10), "I")
+            Exec("UPDATE MEMBER SET CERTSTARTDATE = '2025-02-01' WHERE STATEWICID = '{0}'", infant.Item1)
+            Exec("INSERT INTO CHILD (STATEWICID, CURRENTLYBREASTFED, AMOUNTBREASTFEEDING) VALUES ('{0}', '{1}', '{2}')", infant.Item1, infant.Item2, infant.Item3)
+        Next
+        Dim items = New WIC.Breastfeeding.BreastFeedingManager().GetBFSummaryReportItems("010", "011", 3, 2025, StateOfficeReportEnum.SelectClinic)
+        Assert.Equal({"011:2:1:1:50:100:50"}, items.Cast(Of WIC.Breastfeeding.BFSummaryListItem)().Select(Function(i) i.ClinicId & ":" & i.TotalInfants & ":" & i.TotalBFInfants & ":" &
+            i.TotalExclusivelyBFInfants & ":" & i.InfantsExclusivelyBreastfedPercent & ":" & i.BFInfantsExclusivelyBreastfedPercent & ":" & i.BFInfantsPercent))
     End Sub
 
 End Class
