@@ -299,6 +299,9 @@ Partial Public Class frmIdentifyChecks
             ' Clicks on headers or empty space are ignored.
             If (HTI.Type <> DataGrid.HitTestType.Cell) Then Return
             If dgChecks.CurrentCell.ColumnNumber = CheckColumn Then   'Checkbox column
+                ' Mono's check box column keeps the state it read on the cell's edit and writes it back when the cell is
+                ' left (a row clicked into lost the tick set here): its edit is ended first, the row's value kept.
+                dgChecks.EndEdit(dgChecks.TableStyles(0).GridColumnStyles(0), dgChecks.CurrentCell.RowNumber, True)
                 If dgChecks(dgChecks.CurrentCell.RowNumber, 0) = True Then
                     dgChecks(dgChecks.CurrentCell.RowNumber, 0) = False
                 Else
