@@ -278,6 +278,7 @@ Namespace Infragistics.Win.UltraWinTabControl
         Private mLastTab As UltraTab
         Private mOrientation As UltraWinTabs.TabOrientation
         Private mLayoutStyle As UltraWinTabs.TabLayoutStyle
+        Private mTabsPerRow As Integer
 
         Public Event SelectedTabChanged As EventHandler(Of SelectedTabChangedEventArgs)
         Public Event SelectedTabChanging As EventHandler(Of SelectedTabChangingEventArgs)
@@ -320,6 +321,14 @@ Namespace Infragistics.Win.UltraWinTabControl
         Public Property AlphaBlendMode() As AlphaBlendMode
         Public Property UseOsThemes() As DefaultableBoolean
         Public Property TabsPerRow() As Integer
+            Get
+                Return mTabsPerRow
+            End Get
+            Set(ByVal value As Integer)
+                mTabsPerRow = value
+                FitTabs()
+            End Set
+        End Property
         Public Property Style() As Integer
         Public Property ViewStyle() As Integer
         Public Property UseHotTracking() As DefaultableBoolean
@@ -350,8 +359,29 @@ Namespace Infragistics.Win.UltraWinTabControl
             Set(ByVal value As UltraWinTabs.TabLayoutStyle)
                 mLayoutStyle = value
                 Multiline = value >= UltraWinTabs.TabLayoutStyle.MultiRowAutoSize
+                FitTabs()
             End Set
         End Property
+
+        ''' <summary>Tabs per row: each tab takes an even share of the strip (Mono's own rows run past its edge);
+        ''' drawn by the control so a disabled tab shows greyed.</summary>
+        Private Sub FitTabs()
+            If mTabsPerRow <= 0 OrElse mLayoutStyle <> UltraWinTabs.TabLayoutStyle.MultiRowTabsPerRow Then Return
+            SizeMode = TabSizeMode.Fixed
+            DrawMode = TabDrawMode.OwnerDrawFixed
+            ItemSize = New Size((Width - 8) \ mTabsPerRow, Math.Max(ItemSize.Height, Font.Height + 6))
+        End Sub
+
+        Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
+            MyBase.OnSizeChanged(e)
+            FitTabs()
+        End Sub
+
+        Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
+            Dim t As UltraTab = TabOf(TabPages(e.Index))
+            TextRenderer.DrawText(e.Graphics, TabPages(e.Index).Text, Font, e.Bounds, If(t Is Nothing OrElse t.Enabled, SystemColors.ControlText, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            MyBase.OnDrawItem(e)
+        End Sub
 
         ''' <summary>Shows the pages of the visible tabs, in the order of Tabs.</summary>
         Friend Sub SyncPages()
