@@ -274,6 +274,11 @@ Private Sub DataGrid_MouseUp(ByVal sender As Object, ByVal e As System.Windows.F
                         Me.SelectRow(t)
                     Next
                 End If
+            ElseIf Control.ModifierKeys = Keys.None Then
+                ' A plain click marks the clicked row alone: neither grid marks a row on a cell
+                ' click (Mono's keeps the rows marked before), so the window's add takes none.
+                ResetSelection()
+                Me.SelectRow(info.Row)
             End If
         End If
     End If

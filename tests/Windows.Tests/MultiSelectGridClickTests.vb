@@ -1,0 +1,42 @@
+Imports System.Windows.Forms
+
+''' <summary>061's row-select grid in the multiple-row mode the certification's available risk factors use (F2).</summary>
+Public Class MultiSelectGridClickTests
+
+    Private Class ClickedGrid
+        Inherits WIC.Windows.Common.DataGrid
+        Public Sub ClickRow(ByVal row As Integer)
+            Dim cell As Drawing.Rectangle = GetCellBounds(row, 0)
+            Dim e As New MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + cell.Height \ 2, 0)
+            OnMouseDown(e)
+            OnMouseUp(e)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub APlainClickMarksTheClickedRowAloneAndTellsOfIt()
+        Using form As New Form(), grid As New ClickedGrid(), table As New DataTable("RiskFactorReferences")
+            table.Columns.Add("RiskFactorCode", GetType(String))
+            For Each code As String In {"134", "201", "401"}
+                table.Rows.Add(code)
+            Next
+            grid.Mode = WIC.Windows.Common.SelectionMode.Multiple
+            grid.ReadOnly = True
+            grid.Size = New Drawing.Size(300, 200)
+            form.Controls.Add(grid)
+            form.Show()
+            grid.DataSource = table.DefaultView
+            Dim selections As Integer
+            AddHandler grid.SelectionChanged, Sub() selections += 1
+
+            grid.ClickRow(1)
+            grid.ClickRow(2)
+
+            Assert.Equal(2, selections)
+            Assert.False(grid.IsSelected(1))
+            Assert.True(grid.IsSelected(2))
+            Assert.Equal(1, grid.SelectedRowCount)
+        End Using
+    End Sub
+
+End Class
