@@ -2156,10 +2156,16 @@ INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95
 INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (2, 120, -2.0, 16.9, 0.14, 13.68, 13.98, 14.5, 15.5, 16.9, 18.76, 20.06, 21.11, 23.01, 24.56);
 INSERT INTO BMI (Sex, Agemos, L, M, S, C3, C5, C10, C25, C50, C75, C85, C90, C95, C97) VALUES (2, 240, -1.4, 21.7, 0.15, 17.11, 17.56, 18.3, 19.74, 21.7, 24.2, 25.86, 27.15, 29.37, 31.07);
 
--- The programs a participant is referred to (F2 Referrals: 062 ctlReferrals and frmReferralContact read
--- V_REFERRAL_ITEMS through the local reference data): two state-level programs of one organization.
-INSERT INTO V_REFERRAL_ITEMS (ProgramLevel, StateProgramId, AgencyProgramId, ClinicProgramId, OrganizationId, ACTIVE, OrganizationName, OrganizationAddress1, ProgramName, AgencyId, CliniServiceSiteId, City, StateCd, ZipCode, Telephone1) VALUES ('S', 1, 0, 0, 1, 'Y', 'Capital County Health Department', '20 Main Street', 'Immunization clinic', '010', '011', 'Capital City', 'ZZ', '99002', '5550120');
-INSERT INTO V_REFERRAL_ITEMS (ProgramLevel, StateProgramId, AgencyProgramId, ClinicProgramId, OrganizationId, ACTIVE, OrganizationName, OrganizationAddress1, ProgramName, AgencyId, CliniServiceSiteId, City, StateCd, ZipCode, Telephone1) VALUES ('S', 2, 0, 0, 1, 'Y', 'Capital County Health Department', '20 Main Street', 'Food bank', '010', '011', 'Capital City', 'ZZ', '99002', '5550120');
+-- The programs a participant is referred to (F2 Referrals: 062 ctlReferrals and frmReferralContact read the view
+-- V_REFERRAL_ITEMS through the local reference data; WicSystemAdmin's Programs adds more): two state-level programs
+-- of one organization.
+INSERT INTO ORGANIZATION (ORGANIZATIONID, NAME, ACTIVE, ADDRESS1, CITY, STATECD, ZIPCODE, TELEPHONE1, ISOUTREACHAGENCY, CREATEDTTM, MODIFYDTTM) VALUES (1, 'Capital County Health Department', 'Y', '20 Main Street', 'Capital City', 'ZZ', '99002', '5550120', 'N', '2024-01-01', '2024-01-01');
+INSERT INTO STATEPROGRAM (STATEPROGRAMID, NAME, ACTIVE, CREATEDTTM, MODIFYDTTM) VALUES (1, 'Immunization clinic', 'Y', '2024-01-01', '2024-01-01');
+INSERT INTO STATEPROGRAM (STATEPROGRAMID, NAME, ACTIVE, CREATEDTTM, MODIFYDTTM) VALUES (2, 'Food bank', 'Y', '2024-01-01', '2024-01-01');
+INSERT INTO STATEPROGRAMORGANIZATION (STATEPROGRAMID, ORGANIZATIONID) VALUES (1, 1);
+INSERT INTO STATEPROGRAMORGANIZATION (STATEPROGRAMID, ORGANIZATIONID) VALUES (2, 1);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ORGANIZATION', 1);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('STATEPROGRAM', 2);
 
 -- The caseload assigned to each agency and clinic (060 frmEditAssignedCaseload edits the rows kept: one a WIC category), none yet.
 INSERT INTO ASSIGNEDCASELOAD (AGENCYID, TOTALASSIGNEDCASELOAD) VALUES ('010', 0);

@@ -7570,27 +7570,35 @@ CREATE TABLE V_REFERRAL_CONTACT_LISTITEMS (
     PRIMARY KEY (ProgramId, CertStartDate, CreateDtTm, ModifyDtTm)
 );
 
--- V_REFERRAL_ITEMS (a view in the product; a table here): Mapping/Mappings.2.vb
-CREATE TABLE V_REFERRAL_ITEMS (
-    ProgramLevel varchar(1) NULL,
-    StateProgramId int NULL,
-    AgencyProgramId int NULL,
-    ClinicProgramId int NULL,
-    OrganizationId int NULL,
-    ACTIVE varchar(1) NULL,
-    OrganizationName varchar(80) NULL,
-    OrganizationAddress1 varchar(50) NULL,
-    OrganizationAddress2 varchar(50) NULL,
-    ProgramName varchar(80) NULL,
-    AgencyId varchar(3) NULL,
-    CliniServiceSiteId varchar(3) NULL,
-    City varchar(30) NULL,
-    StateCd varchar(2) NULL,
-    ZipCode varchar(9) NULL,
-    Telephone1 varchar(10) NULL,
-    Telephone2 varchar(10) NULL,
-    EmailAddress varchar(100) NULL
-);
+-- V_REFERRAL_ITEMS: Mapping/Mappings.2.vb (ParticipantManager.GetReferralItems: WicSystemAdmin's program tree, the
+-- participant's referrals). In the product a view: each referral program that Programs saves (ParticipantManager
+-- SaveProgram), state, agency or clinic level, with its location and each organization it is offered by. A clinic
+-- program's state program is its agency program's.
+CREATE VIEW V_REFERRAL_ITEMS AS
+SELECT 'S' AS ProgramLevel, p.STATEPROGRAMID AS StateProgramId, 0 AS AgencyProgramId, 0 AS ClinicProgramId,
+       o.ORGANIZATIONID AS OrganizationId, p.ACTIVE AS ACTIVE, o.NAME AS OrganizationName, o.ADDRESS1 AS OrganizationAddress1,
+       o.ADDRESS2 AS OrganizationAddress2, p.NAME AS ProgramName, CAST(NULL AS varchar(3)) AS AgencyId,
+       CAST(NULL AS varchar(3)) AS CliniServiceSiteId, o.CITY AS City, o.STATECD AS StateCd, o.ZIPCODE AS ZipCode,
+       o.TELEPHONE1 AS Telephone1, o.TELEPHONE2 AS Telephone2, o.EMAILADDRESS AS EmailAddress
+FROM STATEPROGRAM p
+LEFT JOIN STATEPROGRAMORGANIZATION po ON po.STATEPROGRAMID = p.STATEPROGRAMID
+LEFT JOIN ORGANIZATION o ON o.ORGANIZATIONID = po.ORGANIZATIONID
+UNION ALL
+SELECT 'A', p.STATEPROGRAMID, p.AGENCYPROGRAMID, 0, o.ORGANIZATIONID, p.ACTIVE, o.NAME, o.ADDRESS1, o.ADDRESS2, p.NAME,
+       l.AGENCYID, CAST(NULL AS varchar(3)), o.CITY, o.STATECD, o.ZIPCODE, o.TELEPHONE1, o.TELEPHONE2, o.EMAILADDRESS
+FROM AGENCYPROGRAM p
+LEFT JOIN AGENCYPROGRAMLOCATION l ON l.AGENCYPROGRAMID = p.AGENCYPROGRAMID
+LEFT JOIN AGENCYPROGRAMORGANIZATION po ON po.AGENCYPROGRAMID = p.AGENCYPROGRAMID
+LEFT JOIN ORGANIZATION o ON o.ORGANIZATIONID = po.ORGANIZATIONID
+UNION ALL
+SELECT 'C', COALESCE(a.STATEPROGRAMID, 0), CAST(p.AGENCYPROGRAMID AS int), CAST(p.CLINICPROGRAMID AS int), o.ORGANIZATIONID,
+       p.ACTIVE, o.NAME, o.ADDRESS1, o.ADDRESS2, p.NAME, l.AGENCYID, l.SERVICESITEID, o.CITY, o.STATECD, o.ZIPCODE,
+       o.TELEPHONE1, o.TELEPHONE2, o.EMAILADDRESS
+FROM CLINICPROGRAM p
+LEFT JOIN AGENCYPROGRAM a ON a.AGENCYPROGRAMID = p.AGENCYPROGRAMID
+LEFT JOIN CLINICPROGRAMLOCATION l ON l.CLINICPROGRAMID = p.CLINICPROGRAMID
+LEFT JOIN CLINICPROGRAMORGANIZATION po ON po.CLINICPROGRAMID = p.CLINICPROGRAMID
+LEFT JOIN ORGANIZATION o ON o.ORGANIZATIONID = po.ORGANIZATIONID;
 
 -- V_REFRRAL (a view in the product; a table here): Mapping/Mappings.2.vb
 CREATE TABLE V_REFRRAL (

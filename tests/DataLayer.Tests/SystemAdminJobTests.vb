@@ -66,6 +66,22 @@ Public Class SystemAdminJobTests
         Assert.Equal("Iron & folic acid every day?", Assert.Single(saved.QuestionTexts).Description)
     End Sub
 
+    ''' <summary>Y2: an agency program saved under a state program and an organization, as Programs saves it, is in the
+    ''' list the program tree is drawn from (V_REFERRAL_ITEMS is a view of the saved programs).</summary>
+    <Fact>
+    Public Sub AProgramSavedUnderAnOrganizationIsInTheProgramTreesList()
+        Dim program As New WIC.Participant.ReferralItem()
+        program.ProgramLevel = "A" : program.ProgramName = "Baby formula help" : program.StateProgramId = 2
+        Dim location As New WIC.Participant.AgencyProgramLocation() : location.AgencyId = "010"
+        Dim locations As New WIC.Participant.AgencyProgramLocations() : locations.Add(location)
+        Dim organization As New WIC.Participant.ProgramOrganization() : organization.OrganizationId = 1
+        Dim organizations As New WIC.Participant.ProgramOrganizations() : organizations.Add(organization)
+        Call New WIC.Participant.ParticipantManager().SaveProgram(program, New WIC.Participant.ClinicProgramLocations(), locations, organizations)
+
+        Dim saved = New WIC.Participant.ParticipantManager().GetReferralPrograms("010", "011").Cast(Of WIC.Participant.ReferralItem)().Single(Function(i) i.ProgramName = "Baby formula help")
+        Assert.Equal(("A", 2, 1, "Capital County Health Department"), (saved.ProgramLevel, saved.StateProgramId, saved.OrganizationId, saved.OrganizationName))
+    End Sub
+
     ''' <summary>Y4: the EBT settings saved in the EBT management window are the ones it reads back.</summary>
     <Fact>
     Public Sub TheEBTSettingsSavedAreTheOnesReadBack()
