@@ -6949,20 +6949,13 @@ CREATE TABLE V_AddressLabels (
     Telephone varchar(10) NULL
 );
 
--- V_AGENCYPROGRAM_LOCATION (a view in the product; a table here): Mapping/AgencyProgramLocationListItemMapping.vb
-CREATE TABLE V_AGENCYPROGRAM_LOCATION (
-    AGENCYPROGRAMID int NOT NULL,
-    NAME varchar(80) NULL,
-    AGENCYID varchar(3) NULL,
-    STATEPROGRAMID int NULL,
-    SORTVALUE int NULL,
-    ACTIVE varchar(1) NULL,
-    CREATEUSERID varchar(20) NULL,
-    CREATEDTTM datetime NULL,
-    MODIFYUSERID varchar(20) NULL,
-    MODIFYDTTM datetime NULL,
-    PRIMARY KEY (AGENCYPROGRAMID)
-);
+-- V_AGENCYPROGRAM_LOCATION: Mapping/AgencyProgramLocationListItemMapping.vb (the agency programs a clinic program of
+-- Programs may link to, by agency). In the product a view: each agency program with each agency it is offered in.
+CREATE VIEW V_AGENCYPROGRAM_LOCATION AS
+SELECT p.AGENCYPROGRAMID, p.NAME, l.AGENCYID, p.STATEPROGRAMID, p.SORTVALUE, p.ACTIVE, p.CREATEUSERID, p.CREATEDTTM,
+       p.MODIFYUSERID, p.MODIFYDTTM
+FROM AGENCYPROGRAM p
+JOIN AGENCYPROGRAMLOCATION l ON l.AGENCYPROGRAMID = p.AGENCYPROGRAMID;
 
 -- V_CertificationDueSummaryListItems (a view in the product; a table here): Mapping/CertificationDueSummaryListItemMapping.vb
 CREATE TABLE V_CertificationDueSummaryListItems (

@@ -67,7 +67,8 @@ Public Class SystemAdminJobTests
     End Sub
 
     ''' <summary>Y2: an agency program saved under a state program and an organization, as Programs saves it, is in the
-    ''' list the program tree is drawn from (V_REFERRAL_ITEMS is a view of the saved programs).</summary>
+    ''' list the program tree is drawn from (V_REFERRAL_ITEMS is a view of the saved programs) and among the agency's
+    ''' programs a clinic program may link to (V_AGENCYPROGRAM_LOCATION).</summary>
     <Fact>
     Public Sub AProgramSavedUnderAnOrganizationIsInTheProgramTreesList()
         Dim program As New WIC.Participant.ReferralItem()
@@ -80,6 +81,7 @@ Public Class SystemAdminJobTests
 
         Dim saved = New WIC.Participant.ParticipantManager().GetReferralPrograms("010", "011").Cast(Of WIC.Participant.ReferralItem)().Single(Function(i) i.ProgramName = "Baby formula help")
         Assert.Equal(("A", 2, 1, "Capital County Health Department"), (saved.ProgramLevel, saved.StateProgramId, saved.OrganizationId, saved.OrganizationName))
+        Assert.Contains("Baby formula help", New WIC.Participant.ParticipantManager().GetAgencyProgramLocationListItems("010").Cast(Of WIC.Participant.AgencyProgramLocationListItem)().Select(Function(i) i.ProgramName))
     End Sub
 
     ''' <summary>Y4: the EBT settings saved in the EBT management window are the ones it reads back.</summary>
