@@ -54,6 +54,20 @@ End Property
 
 
 ''' <summary>
+''' The list the grid shows. A new list leaves no row marked, as Windows' grid makes its rows anew: Mono's
+''' keeps the marks at their positions, past the end of a shorter list, where its next click fails.
+''' </summary>
+Public Shadows Property DataSource() As Object
+    Get
+        Return MyBase.DataSource
+    End Get
+    Set(ByVal value As Object)
+        ResetSelection()
+        MyBase.DataSource = value
+    End Set
+End Property
+
+''' <summary>
 ''' Gets or Sets the selection mode of the datagrid.
 ''' </summary>
 ''' <remarks>You can sets the selection mode depend if multiple or single rows are

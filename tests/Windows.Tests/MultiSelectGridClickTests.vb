@@ -15,17 +15,13 @@ Public Class MultiSelectGridClickTests
 
     <Fact>
     Public Sub APlainClickMarksTheClickedRowAloneAndTellsOfIt()
-        Using form As New Form(), grid As New ClickedGrid(), table As New DataTable("RiskFactorReferences")
-            table.Columns.Add("RiskFactorCode", GetType(String))
-            For Each code As String In {"134", "201", "401"}
-                table.Rows.Add(code)
-            Next
+        Using form As New Form(), grid As New ClickedGrid()
             grid.Mode = WIC.Windows.Common.SelectionMode.Multiple
             grid.ReadOnly = True
             grid.Size = New Drawing.Size(300, 200)
             form.Controls.Add(grid)
             form.Show()
-            grid.DataSource = table.DefaultView
+            grid.DataSource = Codes("134", "201", "401")
             Dim selections As Integer
             AddHandler grid.SelectionChanged, Sub() selections += 1
 
@@ -38,5 +34,36 @@ Public Class MultiSelectGridClickTests
             Assert.Equal(1, grid.SelectedRowCount)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ANewListLeavesNoRowMarkedAndTakesTheNextClick()
+        Using form As New Form(), grid As New ClickedGrid()
+            grid.Mode = WIC.Windows.Common.SelectionMode.Multiple
+            grid.ReadOnly = True
+            grid.Size = New Drawing.Size(300, 200)
+            form.Controls.Add(grid)
+            form.Show()
+            grid.DataSource = Codes("134", "201", "401")
+            grid.ClickRow(2)
+
+            ' Add took 401: the window shows the list without it.
+            grid.BindingContext = New BindingContext()
+            grid.DataSource = Codes("134", "201")
+            Assert.Equal(0, grid.SelectedRowCount)
+
+            grid.ClickRow(0)
+            Assert.True(grid.IsSelected(0))
+            Assert.Equal(1, grid.SelectedRowCount)
+        End Using
+    End Sub
+
+    Private Shared Function Codes(ByVal ParamArray values() As String) As DataView
+        Dim table As New DataTable("RiskFactorReferences")
+        table.Columns.Add("RiskFactorCode", GetType(String))
+        For Each code As String In values
+            table.Rows.Add(code)
+        Next
+        Return table.DefaultView
+    End Function
 
 End Class
