@@ -1320,6 +1320,8 @@ INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipal
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (1, 'VENDOR', '101', 1, 'Phys', 'Y');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (2, 'VENDOR', '102', 2, 'Phys', 'Y');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (3, 'VENDOR', '103', 3, 'Phys', 'Y');
+-- A vendor's physical ZIP code as the rebate invoice reads it (049 SupplierRebateInvoiceData: VENDOR.PhysicalZipCode).
+UPDATE VENDOR SET PhysicalZipCode = (SELECT A.ZIPCode FROM AddressCrossRef X JOIN Address A ON A.AddressID = X.AddressID WHERE X.TableName = 'VENDOR' AND X.TableKey = VENDOR.VENDORID AND X.AddressType = 'Phys');
 INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (1, 'Carl', 'Corner', '5555550211');
 INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (2, 'Mary', 'Main', '5555550212');
 INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (3, 'Paul', 'Pharma', '5555550213');
