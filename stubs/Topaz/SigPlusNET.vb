@@ -1,7 +1,10 @@
 ' A plain stand-in for the signature pad control (Topaz.SigPlusNET), written for this project's
-' runs and tests: there is no signature pad here. TabletConnectQuery is False, so the WIC windows
-' report "Signature Device is not connected"; the tablet state and the image settings are kept as
-' set; the pad holds no ink (NumberOfTabletPoints 0, no hot spot pressed); a signature string set
+' runs and tests: a pad with no pen. TabletConnectQuery is True; the tablet state and the image
+' settings are kept as set; the pad holds no ink (NumberOfTabletPoints 0); its face is the window
+' the control sits in (the control and the controls beside it): while the tablet is on, a mouse
+' press on the face is a touch at that point of the LCD (the window's client area scaled to the
+' LCD's last whole refresh) and counts for each key pad hot spot the code placed there
+' (KeyPadQueryHotSpot), until the tablet or the hot spot list is cleared; a signature string set
 ' with SetSigString is kept and given back, and its image is a blank white picture of the image
 ' size set (the pad's own ink encoding is not read).
 
@@ -14,26 +17,54 @@ Namespace Topaz
         Private mImageXSize As Integer = 2000
         Private mImageYSize As Integer = 400
         Private mSigString As String = String.Empty
+        Private mLcd As New Size(320, 240)
+        Private mHotSpots As New Dictionary(Of Integer, Rectangle)
+        Private mTouches As New Dictionary(Of Integer, Integer)
+        Private mFace As New List(Of Control)
 
         Public Sub New()
             MyBase.New()
             Me.BackColor = Color.White
+            ' Mono's control leaves a Windows Forms context on a pool thread it is made on (the pad's timer), where nothing runs what is posted to it.
+            If Threading.Thread.CurrentThread.IsThreadPoolThread Then Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
         End Sub
 
-        ''' <summary>False: no pad is attached.</summary>
+        ''' <summary>True: this pad is attached.</summary>
         Public Function TabletConnectQuery() As Boolean
-            Return False
+            Return True
         End Function
 
+        ''' <summary>Turning the tablet on makes the control and the controls beside it the pad's face.</summary>
         Public Sub SetTabletState(ByVal state As Integer)
             mTabletState = state
+            Dim face As New List(Of Control) From {Me}
+            If Parent IsNot Nothing Then face.AddRange(Parent.Controls.Cast(Of Control)())
+            For Each c As Control In face
+                If Not mFace.Contains(c) Then
+                    mFace.Add(c)
+                    AddHandler c.MouseDown, AddressOf Touch
+                End If
+            Next
+        End Sub
+
+        ''' <summary>A press on the face while the tablet is on: the hot spots holding its point on the LCD are touched.</summary>
+        Private Sub Touch(ByVal sender As Object, ByVal e As MouseEventArgs)
+            Dim c As Control = CType(sender, Control), face As Form = c.FindForm()
+            If mTabletState <> 1 OrElse face Is Nothing OrElse face.ClientSize.Width = 0 OrElse face.ClientSize.Height = 0 Then Return
+            Dim at As Point = face.PointToClient(c.PointToScreen(e.Location))
+            Dim p As New Point(at.X * mLcd.Width \ face.ClientSize.Width, at.Y * mLcd.Height \ face.ClientSize.Height)
+            SyncLock mTouches
+                For Each spot As KeyValuePair(Of Integer, Rectangle) In mHotSpots
+                    If spot.Value.Contains(p) Then mTouches(spot.Key) = KeyPadQueryHotSpot(spot.Key) + 1
+                Next
+            End SyncLock
         End Sub
 
         Public Function GetTabletState() As Integer
             Return mTabletState
         End Function
 
-        ''' <summary>Ink points captured: none, as there is no pad.</summary>
+        ''' <summary>Ink points captured: none, as the pad has no pen.</summary>
         Public Function NumberOfTabletPoints() As Integer
             Return 0
         End Function
@@ -74,6 +105,9 @@ Namespace Topaz
 
         Public Sub ClearTablet()
             mSigString = String.Empty
+            SyncLock mTouches
+                mTouches.Clear()
+            End SyncLock
         End Sub
 
         Public Sub ClearSigWindow(ByVal location As Integer)
@@ -88,7 +122,9 @@ Namespace Topaz
         Public Sub LCDSetWindow(ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer)
         End Sub
 
+        ''' <summary>A refresh from the LCD's corner gives the LCD's size.</summary>
         Public Sub LCDRefresh(ByVal mode As Integer, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer)
+            If x = 0 AndAlso y = 0 Then mLcd = New Size(width, height)
         End Sub
 
         Public Sub LCDSendGraphic(ByVal destination As Integer, ByVal mode As Integer, ByVal x As Integer, ByVal y As Integer, ByVal picture As Image)
@@ -98,14 +134,23 @@ Namespace Topaz
         End Sub
 
         Public Sub KeyPadAddHotSpot(ByVal key As Integer, ByVal coords As Integer, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer)
+            mHotSpots(key) = New Rectangle(x, y, width, height)
         End Sub
 
         Public Sub KeyPadClearHotSpotList()
+            SyncLock mTouches
+                mHotSpots.Clear()
+                mTouches.Clear()
+            End SyncLock
         End Sub
 
-        ''' <summary>Times the hot spot was pressed: never, as there is no pad.</summary>
+        ''' <summary>Touches on the hot spot since the tablet or the list was cleared.</summary>
         Public Function KeyPadQueryHotSpot(ByVal key As Integer) As Integer
-            Return 0
+            Dim count As Integer
+            SyncLock mTouches
+                mTouches.TryGetValue(key, count)
+            End SyncLock
+            Return count
         End Function
 
     End Class

@@ -1,0 +1,27 @@
+''' <summary>N2 (028 frmCaptureSignature, a breast pump issued): the pad is connected and holds no ink; its OK touched on the signature screen.</summary>
+Public Class SignaturePadTests
+
+    <Fact>
+    Public Sub OkTouchedWithNoInkGivesTheOkButtonAndAnEmptySignature()
+        Dim pad As New WIC.Windows.Common.SignatureDeviceController()
+        Dim pressed As New Threading.ManualResetEventSlim(), button As Integer = -1
+        AddHandler pad.ButtonPressed, Sub(b)
+                                          button = b
+                                          pressed.Set()
+                                      End Sub
+        pad.ShowLCDWindow = True
+        pad.OpenDevice()
+        pad.ShowScreen(New WIC.Windows.Common.Screen() With {.ScreenType = WIC.Windows.Common.Screen.ScreenTypeEnum.Graphic})
+        ' The OK hot spot of the 4x3 pad (model 1) lies at 6,103 60x20 on its 240x128 LCD.
+        Dim face As System.Windows.Forms.Form = pad.Device.FindForm()
+        Dim at As Drawing.Point = pad.Device.PointToClient(face.PointToScreen(New Drawing.Point(36 * face.ClientSize.Width \ 240, 113 * face.ClientSize.Height \ 128)))
+        GetType(System.Windows.Forms.Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pad.Device, {New System.Windows.Forms.MouseEventArgs(System.Windows.Forms.MouseButtons.Left, 1, at.X, at.Y, 0)})
+
+        Assert.True(pressed.Wait(5000))
+        Assert.Equal(CInt(WIC.Windows.Common.Screen.ButtonTypeEnum.ButtonOk), button)
+        Assert.Equal("", pad.SignatureData)
+        Assert.Null(pad.SignatureImage)
+        pad.CloseDevice()
+    End Sub
+
+End Class
