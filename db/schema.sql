@@ -9195,7 +9195,7 @@ CREATE TABLE TERMINATESTAMP (
 
 -- TRAININGATTENDED: Mapping/TrainingAttendedItemMapping.vb
 CREATE TABLE TRAININGATTENDED (
-    TRAININGID int NOT NULL,
+    TRAININGID int IDENTITY(1,1) NOT NULL,
     VENDORID varchar(6) NULL,
     TRAININGTYPE varchar(1) NULL,
     DATEATTENDED datetime NULL,
@@ -10489,16 +10489,13 @@ FROM VENDOR v
 LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = v.VENDORID AND px.AddressType = 'Phys'
 LEFT JOIN Address pa ON pa.AddressID = px.AddressID;
 
--- V_VENDOR_TRAINING_SCHEDULED_ITEMS (a view in the product; a table here): Mapping/TrainingScheduledListItemMapping.vb
-CREATE TABLE V_VENDOR_TRAINING_SCHEDULED_ITEMS (
-    TrainingId int NULL,
-    VendorId varchar(6) NULL,
-    TrainingType varchar(1) NULL,
-    DateScheduled datetime NULL,
-    TradeName varchar(50) NULL,
-    Status varchar(1) NULL,
-    PhysicalAddress1 varchar(50) NULL
-);
+-- V_VENDOR_TRAINING_SCHEDULED_ITEMS: Mapping/TrainingScheduledListItemMapping.vb (Training Attended's search); each
+-- training scheduled with its vendor's trade name, status and physical address.
+CREATE VIEW V_VENDOR_TRAINING_SCHEDULED_ITEMS AS
+SELECT t.TRAININGID AS TrainingId, t.VENDORID AS VendorId, t.TRAININGTYPE AS TrainingType, t.DATESCHEDULED AS DateScheduled,
+       l.TRADENAME AS TradeName, l.CURRENTSTATUS AS Status, l.PHYSICALADDRESS AS PhysicalAddress1
+FROM TRAININGSCHEDULED t
+JOIN V_VENDORLIST l ON l.VENDORID = t.VENDORID;
 
 -- V_VENDOR_VIOLATIONS_REPORTITEMS (a view in the product; a table here): Mapping/VendorViolationReportItemMapping.vb
 CREATE TABLE V_VENDOR_VIOLATIONS_REPORTITEMS (

@@ -79,6 +79,22 @@ Public Class VendorListJobTests
         Assert.Equal("1", check.Tables(0).Rows(0)("SUCCESS"))
     End Sub
 
+    ''' <summary>V6: Training Attended's search lists the vendor a training of that type was scheduled for that day, and
+    ''' its attendance is saved.</summary>
+    <Fact>
+    Public Sub ATrainingScheduledIsFoundByItsTypeAndDate()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('000221', 'Training Grocery', '3')")
+        helper.ExecuteNonQuery("INSERT INTO TRAININGSCHEDULED (VENDORID, TRAININGTYPE, DATESCHEDULED) VALUES ('000221', '1', '2031-03-03')")
+
+        Dim found = New WIC.Vendor.VendorManager().GetTrainingScheduledListItems("1", #3/3/2031#)
+
+        Assert.Equal("Training Grocery", Assert.Single(found).VendorName)
+        found(0).IsAttended = True
+        Call New WIC.Vendor.VendorManager().SaveTrainingAttended(found, "", Nothing, "", "1", "clinic1")
+        Assert.Equal(1, CInt(helper.ExecuteScalar("SELECT COUNT(*) FROM TRAININGATTENDED WHERE VENDORID = '000221' AND ATTENDED = 'Y'")))
+    End Sub
+
     ''' <summary>V11: a closing trigger (an event closed with its follow-up) is saved as the window sends it.</summary>
     <Fact>
     Public Sub AClosingTriggerIsSaved()
