@@ -116,20 +116,24 @@ Public Class CertifyJobTests
         Assert.Equal(1, saved.AnthropContacts.Count)
     End Sub
 
-    ''' <summary>The Certification History tab lists an ended certification with its guided-script steps (uspCERTIFICATIONHISTORY_SELECT); one in progress is not listed.</summary>
+    ''' <summary>The Certification History tab lists an ended certification with its guided-script steps (uspCERTIFICATIONHISTORY_SELECT), and
+    ''' before it her completed mid-certification assessment (F4) with its own steps; one in progress is not listed.</summary>
     <Fact>
     Public Sub TheCertificationHistoryListsAnEndedCertificationWithItsSteps()
         AddHousehold("10000021")
         AddMember("20000021", "10000021", "Ann", Today.AddYears(-30), "P")
         Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTENDDATE, CERTWICSTATUS, CREATEUSERID) VALUES (21, '20000021', '2026-01-05', '2026-07-31', 'P', 'clinic1'), (22, '20000021', '{0:yyyy-MM-dd}', NULL, 'P', 'clinic1')", Today)
-        Exec("INSERT INTO CertHistory (CertHistoryID, CertificationID, CertStepID, StepAcknowledged) VALUES (21, 21, '1', 'Y'), (22, 21, '3', 'N')")
+        Exec("INSERT INTO MIDCERTIFICATION (MidCertificationID, CertificationID, DueDate, StartDate, CompletedDate) VALUES (21, 21, '2026-04-05', '2026-04-01', '2026-04-01')")
+        Exec("INSERT INTO CertHistory (CertHistoryID, CertificationID, MidCertificationID, CertStepID, StepAcknowledged) VALUES (21, 21, NULL, '1', 'Y'), (22, 21, NULL, '3', 'N'), (23, NULL, 21, '8', 'Y')")
 
         Dim history = Instance.ParticipantServicesAgent().GetCertificationHistory("20000021").CertificationHistory
 
-        Assert.Equal(1, history.Rows.Count)
-        Assert.Equal("Certification 01/05/2026 - 07/31/2026 Pregnant", history.Rows(0)("CERTHISTORYLINE"))
-        Assert.Equal("Demographics: done", history.Rows(0)("DEMOLINE"))
-        Assert.Equal("Health Information: not done", history.Rows(0)("HEALTHINFOLINE"))
+        Assert.Equal(2, history.Rows.Count)
+        Assert.Equal("21", history.Rows(0)("MIDCERTIFICATIONID").ToString())
+        Assert.Equal("Risk Factors: done", history.Rows(0)("RISKFACTORLINE"))
+        Assert.Equal("Certification 01/05/2026 - 07/31/2026 Pregnant", history.Rows(1)("CERTHISTORYLINE"))
+        Assert.Equal("Demographics: done", history.Rows(1)("DEMOLINE"))
+        Assert.Equal("Health Information: not done", history.Rows(1)("HEALTHINFOLINE"))
     End Sub
 
     ''' <summary>Print Participant Summary (F1) finds her certification period and prints her name and risk factors (V_CERT_SUMMARY, V_PARTICIPANTSUMMARY, V_PARTICIPANTSUMMARY_RISKFACTORS).</summary>
