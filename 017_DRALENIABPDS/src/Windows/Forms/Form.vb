@@ -602,8 +602,22 @@ Public Class Form
                 Me.Focus()
             End If
         End If
+        ' &H10 is WM_CLOSE: Windows closes a modal dialog unvalidated, Mono's close validates its children first.
+        mModalClose = (m.Msg = &H10 AndAlso Modal)
         MyBase.WndProc(m)
+        mModalClose = False
     End Sub
+
+    Private mModalClose As Boolean
+
+    ''' <summary>The validation Mono's close of a modal dialog asks for first answers valid; any other call validates.</summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        If mModalClose Then
+            mModalClose = False
+            Return True
+        End If
+        Return MyBase.ValidateChildren()
+    End Function
 
     Public Sub ReDrawHalo()
         If Not (mHalo Is Nothing) Then

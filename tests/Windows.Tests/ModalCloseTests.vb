@@ -1,0 +1,33 @@
+Imports System.Windows.Forms
+
+''' <summary>F4: a modal dialog of the base form (017) closed by its Cancel button is not validated, as on Windows (Mono's
+''' close validated its children after the dialog's closing: the height/weight dialog's date check ran on its released rules).</summary>
+Public Class ModalCloseTests
+
+    <Fact>
+    Public Sub ADialogClosedByItsCancelButtonIsNotValidated()
+        Dim validated As Integer = 0
+        Using dialog As New DRALENIA.BPDS.Windows.Forms.Form(), box As New TextBox(), cancel As New Button(), clock As New Timer()
+            cancel.CausesValidation = False
+            cancel.DialogResult = DialogResult.Cancel
+            cancel.Top = 40
+            dialog.Controls.Add(box)
+            dialog.Controls.Add(cancel)
+            AddHandler box.Validating, Sub() validated += 1
+            AddHandler cancel.Click, Sub() dialog.Close()
+            AddHandler dialog.Shown, Sub()
+                                         box.Focus()
+                                         clock.Start()
+                                     End Sub
+            clock.Interval = 100
+            AddHandler clock.Tick, Sub()
+                                       clock.Stop()
+                                       cancel.PerformClick()
+                                   End Sub
+
+            Assert.Equal(DialogResult.Cancel, dialog.ShowDialog())
+            Assert.Equal(0, validated)
+        End Using
+    End Sub
+
+End Class
