@@ -136,6 +136,23 @@ Public Class CertifyJobTests
         Assert.Equal("Health Information: not done", history.Rows(1)("HEALTHINFOLINE"))
     End Sub
 
+    ''' <summary>Remove Incomplete Certification (F2, 011 frmParticipantFolder: DeleteIncompleteCert): the attempt's row goes and
+    ''' the member has none in progress; a second removal finds nothing (the folder's "was not removed").</summary>
+    <Fact>
+    Public Sub AnIncompleteCertificationIsRemovedAndASecondRemovalFindsNone()
+        AddHousehold("10000041")
+        AddMember("20000041", "10000041", "Mateo", Today.AddYears(-2), "C")
+        Dim started = StartCertification("20000041", "C").Member.PendingCertificationId
+        Dim agent = Instance.ParticipantServicesAgent()
+        Assert.NotEqual(0, started)
+
+        Dim removed = agent.DeleteIncompleteCert("20000041")
+
+        Assert.Equal(0, removed.Member.PendingCertificationId)
+        Assert.Equal(0L, CLng(mServer.NewHelper().ExecuteScalar("SELECT COUNT(*) FROM CERTCONTACT WHERE CERTIFICATIONID = " & started)))
+        Assert.Null(agent.DeleteIncompleteCert("20000041").StateWicId)
+    End Sub
+
     ''' <summary>Print Participant Summary (F1) finds her certification period and prints her name and risk factors (V_CERT_SUMMARY, V_PARTICIPANTSUMMARY, V_PARTICIPANTSUMMARY_RISKFACTORS).</summary>
     <Fact>
     Public Sub TheParticipantSummaryHoldsHerCertificationAndRiskFactors()
