@@ -1332,6 +1332,12 @@ INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Address', 3);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('AddressCrossRef', 3);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Contact', 3);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ContactCrossRef', 3);
+-- EVENT: each vendor's Applicant event (type 1), which the program writes with every vendor it makes (059
+-- VendorManager.CreateApplicant); the folder's Event Log builds its period nodes from a vendor's events (064 VendorTreeLoader).
+INSERT INTO EVENT (EVENTID, VENDORID, UPDATERECORD, DESCRIPTION, STARTDATE, TYPE, SANCTIONPOINTS, USERID, ACTIONDATE) VALUES (1, '101', 'N', 'Applicant', '2023-12-01', 1, 0, 'clinic1', '2023-12-01');
+INSERT INTO EVENT (EVENTID, VENDORID, UPDATERECORD, DESCRIPTION, STARTDATE, TYPE, SANCTIONPOINTS, USERID, ACTIONDATE) VALUES (2, '102', 'N', 'Applicant', '2023-12-01', 1, 0, 'clinic1', '2023-12-01');
+INSERT INTO EVENT (EVENTID, VENDORID, UPDATERECORD, DESCRIPTION, STARTDATE, TYPE, SANCTIONPOINTS, USERID, ACTIONDATE) VALUES (3, '103', 'N', 'Applicant', '2023-12-01', 1, 0, 'clinic1', '2023-12-01');
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('EventFollowUp', 3);
 
 -- MONITORRESOURCE (and its types, dictionary MONITORRESOURCETYPE): the staff who make vendors' monitoring visits (040
 -- Manage Monitoring Visits, 064 Schedule Monitoring Visit, through uspSecurityGetMonitorResources).
