@@ -476,11 +476,19 @@ Public Class EditableDataGridView
     ''' Unbound grids only: the edited value is copied into the column named by this column's
     ''' DataPropertyName. Example: a column StatusText with DataPropertyName Status writes the
     ''' edited value into the Status cell of the same row. The "" &amp; prefix turns Nothing into an
-    ''' empty string.
+    ''' empty string. Mono reads a new row's cells as empty (their defaults) and makes the row edited in it a row of the grid
+    ''' only after telling of the edit's end, so the value chosen in an empty grid's first row was read and copied as empty
+    ''' and lost: the row becomes the grid's before it is told of, as Mono makes it after.
     ''' </summary>
     Protected Overrides Sub OnCellEndEdit(ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Dim objColumn As DataGridViewColumn
         Try
+            Dim editing As FieldInfo = GetType(DataGridView).GetField("new_row_editing", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If Me.DataSource Is Nothing AndAlso editing IsNot Nothing AndAlso e.RowIndex = Me.NewRowIndex AndAlso CBool(editing.GetValue(Me)) Then
+                editing.SetValue(Me, False)
+                GetType(DataGridView).GetField("editing_row", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Me, Nothing)
+                GetType(DataGridView).GetMethod("PrepareEditingRow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Me, New Object() {True, False})
+            End If
             If Me.DataSource Is Nothing Then
                 If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
                     objColumn = Me.Columns(e.ColumnIndex)

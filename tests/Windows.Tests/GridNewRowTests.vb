@@ -82,6 +82,27 @@ Public Class GridNewRowTests
         End Using
     End Sub
 
+    ''' <summary>V11 Food Price Multipliers: the item chosen in the first row of an empty unbound grid is kept in the id
+    ''' column the item's column names, and the row is one of the grid's.</summary>
+    <Fact>
+    Public Sub AnItemChosenInTheFirstRowOfAnEmptyUnboundGridIsKept()
+        Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView()
+            grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "ItemID", .Visible = False})
+            grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "Item", .DataPropertyName = "ItemID"})
+            grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "Multiplier"})
+            form.Controls.Add(grid)
+            form.Show()
+            grid.MoveToFirstCell()
+
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "201"
+            grid.CurrentCell = grid(2, 0)
+
+            Assert.Equal("201", grid(0, 0).Value)
+            Assert.False(grid.Rows(0).IsNewRow)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ThePriorityCellClickedInTheNewRowStaysCurrentAsTheRowIsAdded()
         Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable()
