@@ -193,6 +193,36 @@ Public Class EditableDataGridView
         End Get
     End Property
 
+    ''' <summary>
+    ''' The columns, found by name ignoring case as on .NET (Mono matches the case).
+    ''' </summary>
+    Public Shadows ReadOnly Property Columns() As NamedColumns
+        Get
+            Return DirectCast(MyBase.Columns, NamedColumns)
+        End Get
+    End Property
+
+    Protected Overrides Function CreateColumnsInstance() As DataGridViewColumnCollection
+        Return New NamedColumns(Me)
+    End Function
+
+    Public Class NamedColumns
+        Inherits DataGridViewColumnCollection
+
+        Public Sub New(ByVal grid As DataGridView)
+            MyBase.New(grid)
+        End Sub
+
+        Default Public Overloads ReadOnly Property Item(ByVal columnName As String) As DataGridViewColumn
+            Get
+                For Each column As DataGridViewColumn In Me
+                    If String.Equals(column.Name, columnName, StringComparison.OrdinalIgnoreCase) Then Return column
+                Next
+                Return Nothing
+            End Get
+        End Property
+    End Class
+
     <DefaultValue(False), _
      Description("Gets or sets a value indicating whether the user is allowed to select more than one cell, row, or column of the System.Windows.Forms.DataGridView at a time.")> _
     Public Overloads Property MultiSelect() As Boolean
@@ -495,6 +525,10 @@ Public Class EditableDataGridView
             End If
 
             MyBase.OnCellEndEdit(e)
+            ' A row added that could not be ended as it was added (a required value typed later) is ended with the
+            ' first cell of it ended: Mono still took it for the new row and moved to a row after it it had not made
+            ' ("Index was out of range").
+            If e.RowIndex = Me.NewRowIndex AndAlso Me.Rows(e.RowIndex).DataBoundItem IsNot Nothing Then EndAddedRow()
 
         Catch ex As Exception
             HandleException(ex)
@@ -1439,15 +1473,7 @@ Public Class EditableDataGridView
         Try
             MyBase.OnUserAddedRow(e)
             OnDefaultValuesNeeded(New DataGridViewRowEventArgs(Me.CurrentRow))
-            Dim editing As FieldInfo = GetType(DataGridView).GetField("new_row_editing", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Dim list As CurrencyManager = If(Me.DataSource Is Nothing, Nothing, TryCast(Me.BindingContext(Me.DataSource, Me.DataMember), CurrencyManager))
-            If list IsNot Nothing AndAlso editing IsNot Nothing Then
-                list.EndCurrentEdit()
-                If Me.Rows.Count > list.Count Then
-                    editing.SetValue(Me, False)
-                    GetType(DataGridView).GetField("editing_row", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Me, Me.Rows(Me.Rows.Count - 1))
-                End If
-            End If
+            EndAddedRow()
             If entered >= 0 AndAlso Me.CurrentCell IsNot Nothing AndAlso Me.CurrentCellAddress.X <> entered Then Me.CurrentCell = Me(entered, Me.CurrentCellAddress.Y)
         Catch ex As Exception
             HandleException(ex)
@@ -1456,6 +1482,21 @@ Public Class EditableDataGridView
         End Try
     End Sub
     Private mAddingRow As Boolean
+
+    ''' <summary>
+    ''' Ends the row the user added in a bound grid; when Mono then shows it twice, its second showing is the new row.
+    ''' </summary>
+    Private Sub EndAddedRow()
+        Dim editing As FieldInfo = GetType(DataGridView).GetField("new_row_editing", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim list As CurrencyManager = If(Me.DataSource Is Nothing, Nothing, TryCast(Me.BindingContext(Me.DataSource, Me.DataMember), CurrencyManager))
+        If list IsNot Nothing AndAlso editing IsNot Nothing Then
+            list.EndCurrentEdit()
+            If Me.Rows.Count > list.Count Then
+                editing.SetValue(Me, False)
+                GetType(DataGridView).GetField("editing_row", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Me, Me.Rows(Me.Rows.Count - 1))
+            End If
+        End If
+    End Sub
 
     ''' <summary>
     ''' Does nothing unless a cell is being edited. A combo editor commits its highlighted item

@@ -28,7 +28,7 @@ Partial Class frmAdjunctiveEligibility
         Me.btnOk = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
         Me.grpAdditionalOptions = New WIC.Windows.Common.GroupBox(Me.components)
-        Me.dgvAdditionalOptions = New WIC.Windows.Common.CustomDataGridView
+        Me.dgvAdditionalOptions = New WIC.Windows.Common.EditableDataGridView
         Me.grpStandardOptions = New WIC.Windows.Common.GroupBox(Me.components)
         Me.lblFDPIR = New System.Windows.Forms.Label
         Me.lblMedicaid = New System.Windows.Forms.Label
@@ -365,5 +365,5 @@ Partial Class frmAdjunctiveEligibility
     Friend WithEvents lblMedicaid As System.Windows.Forms.Label
     Friend WithEvents lblTANF As System.Windows.Forms.Label
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
-    Friend WithEvents dgvAdditionalOptions As WIC.Windows.Common.CustomDataGridView
+    Friend WithEvents dgvAdditionalOptions As WIC.Windows.Common.EditableDataGridView
 End Class

@@ -22,4 +22,25 @@ Public Class CheckBoxCellTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AClickWhoseWindowWritesTheNewValueIntoTheRowFirstKeepsIt()
+        ' As the adjunctive eligibility window's Active (U4): its CellContentClick writes the flipped value into the row.
+        Using form As New DRALENIA.BPDS.Windows.Forms.Form(), grid As New DataGridView(), table As New DataTable()
+            grid.Columns.Add(New DataGridViewCheckBoxColumn With {.Name = "Active", .DataPropertyName = "Active", .TrueValue = "Y", .FalseValue = "N"})
+            table.Columns.Add("Active", GetType(String))
+            table.Rows.Add("N")
+            AddHandler grid.CellContentClick, Sub(sender, e) table.Rows(0)("Active") = "Y"
+            form.Controls.Add(grid)
+            grid.DataSource = table
+            form.Show()
+
+            grid.CurrentCell = grid(0, 0)
+            GetType(DataGridView).GetMethod("OnCellMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellMouseEventArgs(0, 0, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+            GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})
+            grid.EndEdit()
+
+            Assert.Equal("Y", table.Rows(0)("Active"))
+        End Using
+    End Sub
+
 End Class

@@ -113,4 +113,27 @@ Public Class GridNewRowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AnOptionWhoseRequiredNameIsTypedIntoTheNewRowIsSavedOnceAndFoundByItsName()
+        ' As the adjunctive eligibility window (U4) adds an option: the name the row needs is typed into the new row, the
+        ' window looks its columns up as "Name" and "Active".
+        Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable()
+            table.Columns.Add("NAME", GetType(String)).AllowDBNull = False
+            grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "NAME", .DataPropertyName = "NAME"})
+            form.Controls.Add(grid)
+            grid.DataSource = New DataView(table, "", "NAME ASC", DataViewRowState.CurrentRows)
+            form.Show()
+
+            grid.CurrentCell = grid(0, grid.NewRowIndex)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "Head Start"
+            grid.NotifyCurrentCellDirty(True)
+            grid.EndEdit()
+
+            Assert.Equal({"Head Start"}, table.Rows.Cast(Of DataRow)().Select(Function(row) CStr(row("NAME"))))
+            Assert.Equal(2, grid.Rows.Count)
+            Assert.Equal("Head Start", grid(grid.Columns("Name").Index, 0).Value)
+        End Using
+    End Sub
+
 End Class

@@ -875,6 +875,7 @@ Public Class Form
             AddHandler c.KeyPress, AddressOf UpdateFile
         ElseIf TypeOf ctl Is DataGridView Then
             AddHandler DirectCast(ctl, DataGridView).CellPainting, AddressOf CheckBoxCellPainting
+            AddHandler DirectCast(ctl, DataGridView).CellMouseDown, AddressOf CheckBoxCellMouseDown
             AddHandler DirectCast(ctl, DataGridView).CellContentClick, AddressOf CheckBoxCellContentClick
             AddHandler DirectCast(ctl, DataGridView).CellFormatting, AddressOf ComboBoxCellFormatting
             AddHandler DirectCast(ctl, DataGridView).CellValueChanged, AddressOf ComboBoxCellValueChanged
@@ -905,13 +906,26 @@ Public Class Form
             If(e.Value & "" = column.TrueValue & "", System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal, System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal))
         e.Handled = True
     End Sub
+    ''' <summary>
+    ''' A click toggles the value the cell had when it was pressed, as the .NET cell does before the window's
+    ''' CellContentClick handlers run (a handler that writes the new value into the bound row was undone).
+    ''' </summary>
     Private Sub CheckBoxCellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
         Dim grid As DataGridView = DirectCast(sender, DataGridView)
         Dim column As DataGridViewCheckBoxColumn = TrueFalseColumn(grid, e.ColumnIndex, e.RowIndex)
         If column Is Nothing OrElse grid(e.ColumnIndex, e.RowIndex).ReadOnly Then Exit Sub
         grid.CancelEdit()
-        grid(e.ColumnIndex, e.RowIndex).Value = If(grid(e.ColumnIndex, e.RowIndex).Value & "" = column.TrueValue & "", column.FalseValue, column.TrueValue)
+        Dim value As Object = If(mCheckBoxPressed.Equals(New System.Drawing.Point(e.ColumnIndex, e.RowIndex)), mCheckBoxPressedValue, grid(e.ColumnIndex, e.RowIndex).Value)
+        grid(e.ColumnIndex, e.RowIndex).Value = If(value & "" = column.TrueValue & "", column.FalseValue, column.TrueValue)
+        mCheckBoxPressed = New System.Drawing.Point(-1, -1)
     End Sub
+    Private Sub CheckBoxCellMouseDown(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+        If TrueFalseColumn(DirectCast(sender, DataGridView), e.ColumnIndex, e.RowIndex) Is Nothing Then Exit Sub
+        mCheckBoxPressed = New System.Drawing.Point(e.ColumnIndex, e.RowIndex)
+        mCheckBoxPressedValue = DirectCast(sender, DataGridView)(e.ColumnIndex, e.RowIndex).Value
+    End Sub
+    Private mCheckBoxPressed As New System.Drawing.Point(-1, -1)
+    Private mCheckBoxPressedValue As Object
 
     ''' <summary>
     ''' A combo box column listing items by its DisplayMember and keeping their ValueMember: Mono's combo box cell shows
