@@ -1485,12 +1485,20 @@ Public Class EditableDataGridView
 
     ''' <summary>
     ''' Ends the row the user added in a bound grid; when Mono then shows it twice, its second showing is the new row.
+    ''' A sorted list moved the row as it ended and Mono, making its rows again, took the new row's place for a row the
+    ''' user added and added one more to the list (left with no value: NoNullAllowedException): no row is added meanwhile.
     ''' </summary>
     Private Sub EndAddedRow()
         Dim editing As FieldInfo = GetType(DataGridView).GetField("new_row_editing", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim list As CurrencyManager = If(Me.DataSource Is Nothing, Nothing, TryCast(Me.BindingContext(Me.DataSource, Me.DataMember), CurrencyManager))
         If list IsNot Nothing AndAlso editing IsNot Nothing Then
-            list.EndCurrentEdit()
+            Dim adding As Boolean = mAddingRow
+            mAddingRow = True
+            Try
+                list.EndCurrentEdit()
+            Finally
+                mAddingRow = adding
+            End Try
             If Me.Rows.Count > list.Count Then
                 editing.SetValue(Me, False)
                 GetType(DataGridView).GetField("editing_row", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Me, Me.Rows(Me.Rows.Count - 1))

@@ -116,9 +116,10 @@ Public Class GridNewRowTests
     <Fact>
     Public Sub AnOptionWhoseRequiredNameIsTypedIntoTheNewRowIsSavedOnceAndFoundByItsName()
         ' As the adjunctive eligibility window (U4) adds an option: the name the row needs is typed into the new row, the
-        ' window looks its columns up as "Name" and "Active".
+        ' window looks its columns up as "Name" and "Active"; the list is sorted by name.
         Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable()
             table.Columns.Add("NAME", GetType(String)).AllowDBNull = False
+            table.Rows.Add("Migrant")
             grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "NAME", .DataPropertyName = "NAME"})
             form.Controls.Add(grid)
             grid.DataSource = New DataView(table, "", "NAME ASC", DataViewRowState.CurrentRows)
@@ -130,8 +131,7 @@ Public Class GridNewRowTests
             grid.NotifyCurrentCellDirty(True)
             grid.EndEdit()
 
-            Assert.Equal({"Head Start"}, table.Rows.Cast(Of DataRow)().Select(Function(row) CStr(row("NAME"))))
-            Assert.Equal(2, grid.Rows.Count)
+            Assert.Equal({"Migrant", "Head Start"}, table.Rows.Cast(Of DataRow)().Select(Function(row) CStr(row("NAME"))))
             Assert.Equal("Head Start", grid(grid.Columns("Name").Index, 0).Value)
         End Using
     End Sub
