@@ -1473,27 +1473,13 @@ Public Class EditableDataGridView
     ''' once and ended with the values the handler gives it, and its second showing, last, is the new row below it. Mono
     ''' raises no DefaultValuesNeeded: the row added takes its defaults here. Mono drops the current cell with the new row
     ''' it replaces and moves to the first column of the row added: the cell entered (the one clicked) is made current again.
-    ''' Mono tells of the row added while it is still the last row, the new row (no values read, as a window's handler looking
-    ''' for the added row with an empty cell does): a bound grid tells of it with the new row below it.
     ''' </summary>
     Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
         If mAddingRow Then Exit Sub
         mAddingRow = True
         Dim entered As Integer = Me.CurrentCellAddress.X
-        Dim key As Object = GetType(DataGridView).GetField("UserAddedRowEvent", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Dim handlers As [Delegate] = Me.Events(key)
         Try
-            Me.Events.RemoveHandler(key, handlers)
-            Try
-                MyBase.OnUserAddedRow(e)
-            Finally
-                Me.Events.AddHandler(key, handlers)
-            End Try
-            Dim editing As FieldInfo = GetType(DataGridView).GetField("new_row_editing", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Dim list As CurrencyManager = If(Me.DataSource Is Nothing, Nothing, TryCast(Me.BindingContext(Me.DataSource, Me.DataMember), CurrencyManager))
-            If list IsNot Nothing Then editing.SetValue(Me, False) : GetType(DataGridView).GetMethod("PrepareEditingRow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Me, New Object() {False, False})
-            If handlers IsNot Nothing Then DirectCast(handlers, DataGridViewRowEventHandler).Invoke(Me, New DataGridViewRowEventArgs(Me.Rows(Me.NewRowIndex)))
-            If list IsNot Nothing Then GetType(DataGridView).GetMethod("RemoveEditingRow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Me, Nothing) : editing.SetValue(Me, True)
+            MyBase.OnUserAddedRow(e)
             OnDefaultValuesNeeded(New DataGridViewRowEventArgs(Me.CurrentRow))
             EndAddedRow()
             If entered >= 0 AndAlso Me.CurrentCell IsNot Nothing AndAlso Me.CurrentCellAddress.X <> entered Then Me.CurrentCell = Me(entered, Me.CurrentCellAddress.Y)

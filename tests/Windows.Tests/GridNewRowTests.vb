@@ -56,32 +56,6 @@ Public Class GridNewRowTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub ARetailItemAddedIsActiveAsTheWindowGivesTheAddedRowWithoutAnActiveValueY()
-        Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable()
-            table.Columns.Add("Description", GetType(String))
-            table.Columns.Add("Active", GetType(String))
-            grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "Description", .DataPropertyName = "Description"})
-            grid.Columns.Add(New DataGridViewCheckBoxColumn With {.Name = "Active", .DataPropertyName = "Active", .TrueValue = "Y", .FalseValue = "N"})
-            AddHandler grid.UserAddedRow, Sub(sender, e)
-                                              For Each row As DataGridViewRow In grid.Rows
-                                                  If Not row.IsNewRow AndAlso row.Cells(1).Value Is DBNull.Value Then row.Cells(1).Value = "Y" : Exit Sub
-                                              Next
-                                          End Sub
-            form.Controls.Add(grid)
-            grid.DataSource = table
-            form.Show()
-
-            For Each name As String In {"Whole milk", "Skim milk"}
-                grid.CurrentCell = grid(0, grid.NewRowIndex)
-                grid.CurrentCell.Value = name
-            Next
-            grid.CurrentCell = grid(0, 0)
-
-            Assert.Equal({"Whole milk Y", "Skim milk Y"}, table.Rows.Cast(Of DataRow)().Select(Function(row) row("Description") & " " & row("Active")))
-        End Using
-    End Sub
-
     ''' <summary>V11 Food Price Multipliers: the item chosen in the first row of an empty unbound grid is kept in the id
     ''' column the item's column names, and the row is one of the grid's.</summary>
     <Fact>
