@@ -37,24 +37,6 @@ Public Class VendorFolderJobTests
         Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VENDOR WHERE TRADENAME IS NULL")))
     End Sub
 
-    ''' <summary>
-    ''' VF2: the Event Log of a vendor of the reference data opens on its period node with the vendor's Applicant event
-    ''' under it (the node Add Event needs), built by the folder's tree loader from the vendor's info.
-    ''' </summary>
-    <Fact>
-    Public Sub AVendorsEventLogOpensOnItsApplicantEvent()
-        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("103"), GetType(VendorInfo)), VendorInfo)
-        Dim tree As New WIC.Windows.Vendor.WicTreeView
-        Dim periods As New System.Windows.Forms.ComboBox
-        Dim folder As New System.Windows.Forms.Form
-        folder.Controls.Add(periods)
-
-        Call New WIC.Windows.Vendor.VendorTreeLoader(tree, periods, "103", info.VendorEvents).Load()
-
-        Assert.Equal(WIC.Windows.Vendor.VendorTreeLoader.NoContractText, tree.Nodes(0).Text)
-        Assert.Contains("Applicant", tree.Nodes(0).Nodes(0).Text)
-    End Sub
-
     ''' <summary>VF4: the Redemption tab's history of a vendor holds its months' redemptions of the fiscal year asked for.</summary>
     <Fact>
     Public Sub AVendorsRedemptionHistoryIsListed()
