@@ -2051,6 +2051,9 @@ INSERT OR IGNORE INTO INVENTORYLOCATION (INVENTORYLOCATIONID, LOCATIONID, NAME, 
 -- 048 GroceryListManager.Search): two households' lists of the month from the database's making.
 INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE, AUTHORIZEDREPNAME) SELECT 'H0000101', 'W0000101', 'Rivera', 'Ana', 'M', '50000001', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'Luis Rivera';
 INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE) SELECT 'H0000102', 'W0000102', 'Moss', 'Lee', NULL, '50000002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day');
+-- D3 the participants of those lists, of the Central Clinic (the food distribution reports give their redemptions by
+-- agency and clinic).
+INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER) VALUES ('W0000101', 'H0000101', '010', '011', 'Rivera', 'Ana', 'M', '1994-03-08', 'F'), ('W0000102', 'H0000102', '010', '011', 'Moss', 'Lee', NULL, '1998-09-21', 'F');
 -- D1 the food instruments of those lists, issued by serial number, and their items (001 frmRedemption redeems them at
 -- the counter: milk and cereal by the package, fruits and vegetables in cents of cash value), and the UPCs and PLUs the
 -- counter takes for them (EbtAuthorizedUpc: a UPC's item, price and package; PLU 4011 is weighed and priced from the

@@ -18,12 +18,15 @@ Public Class DirectDistributionJobTests
         helper.ExecuteNonQuery("INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, FIRSTNAME) VALUES ('D0000002', 'H0000002', '010', '012', 'Moss', 'Lee')")
         helper.ExecuteNonQuery("INSERT INTO DIRECTDISTRIBUTIONTRANS (DIRECTDISTRIBUTIONTRANSID, TRANSDT, STATEWICID) VALUES (1, '2026-11-03', 'D0000001'), (2, '2026-11-20', 'D0000001'), (3, '2026-11-04', 'D0000002'), (4, '2026-12-02', 'D0000001')")
         helper.ExecuteNonQuery("INSERT INTO DIRECTDISTRIBUTIONTRANSITEM (DIRECTDISTRIBUTIONTRANSID, LINEITEMSEQ, DISTRIBUTIONITEMID, INVENTORYQTY) VALUES (1, 1, 201, 2), (1, 2, 202, 1), (2, 1, 201, 3), (3, 1, 201, 5), (4, 1, 201, 7)")
+        helper.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, SERIALNO, DELIVERYSYSTEMTYPE) VALUES (71001, 'D5000001', 'D'), (71002, 'D5000002', 'C')")
+        helper.ExecuteNonQuery("INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, SERIALNO) VALUES ('H0000001', 'D0000001', 'D5000001'), ('H0000001', 'D0000001', 'D5000002')")
+        helper.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTITEMREDEEMED (REDEEMEDITEMID, FOODINSTRUMENTID, DISTRIBUTIONITEMID, REDEEMEDQUANTITY, UPCCD, PURCHASEDATE) VALUES (71001, 71001, 201, 1, '11110000201', '2026-11-10 14:30:00'), (71002, 71002, 201, 4, '11110000201', '2026-11-10 14:30:00')")
 
         Dim data As New DataSet()
         data.ReadXml(New IO.StringReader(ServiceInstance.DirectDistributionServices.GetDIRFoodDistributed("11/01/2026", "11/30/2026", "010", "010,011" & vbCr & "010,013", False, True)))
 
         Dim milk As DataRow = data.Tables("DIRFoodDistributed").Select("ItemDescription = 'Milk, 1 gallon'").Single()
-        Assert.Equal({"Central Clinic", "5"}, {milk("ServiceSiteName"), CDec(milk("RedeemedQty")).ToString("0")})
+        Assert.Equal({"Central Clinic", "6"}, {milk("ServiceSiteName"), CDec(milk("RedeemedQty")).ToString("0")})
         Assert.Equal(2, data.Tables("DIRFoodDistributed").Rows.Count)
     End Sub
 
