@@ -14,6 +14,8 @@ Public Class DataGridComboBoxColumnStyle
         MyBase.New()
         mComboBox.DropDownStyle = ComboBoxStyle.DropDownList
         mComboBox.Visible = False
+        ' Its own binding context binds the items now: Mono binds a list set before the combo has a parent never.
+        mComboBox.BindingContext = New BindingContext
         mComboBox.DisplayMember = displayMember
         mComboBox.ValueMember = valueMember
         mComboBox.DataSource = dataSource
