@@ -442,6 +442,7 @@ INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) SELECT PERMISSIONID, 1 FROM PE
 -- Role, ROLEPERMISSION, USERPROFILE, USERLOCATIONROLE: a clinic aide (aide01, password Clinic123!) whose role holds the clinic
 -- application only, so a function such as Create New Household answers that the user has no permission.
 INSERT INTO Role (RoleID, RoleName, DESCRIPTION) VALUES (2, 'Clinic Aide', 'Runs the clinic application without its functions');
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Role', 2);
 INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (1, 2);
 INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('aide01', 'NIWKYCedHPpj4WC8fRE+UA==', 'Ada', 'Aide', 'C', '2099-12-31', 'N', 'C', '2024-01-01', 'N', 'N', 'N', 'N');
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 2, 'aide01');
