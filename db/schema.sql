@@ -9311,6 +9311,12 @@ CREATE TABLE VENDOR (
     PhysicalZipCode varchar(9) NULL,
     PRIMARY KEY (VENDORID)
 );
+-- A vendor's PhysicalZipCode follows the ZIP code of its physical address (AddressCrossRef of table VENDOR, type Phys),
+-- where 059 VendorManager saves the vendor profile's addresses.
+CREATE TRIGGER VendorPhysicalZipCodeOfCrossRef AFTER INSERT ON AddressCrossRef WHEN NEW.TableName = 'VENDOR' AND NEW.AddressType = 'Phys'
+BEGIN UPDATE VENDOR SET PhysicalZipCode = (SELECT ZIPCode FROM Address WHERE AddressID = NEW.AddressID) WHERE VENDORID = NEW.TableKey; END;
+CREATE TRIGGER VendorPhysicalZipCodeOfAddress AFTER UPDATE OF ZIPCode ON Address
+BEGIN UPDATE VENDOR SET PhysicalZipCode = NEW.ZIPCode WHERE VENDORID IN (SELECT TableKey FROM AddressCrossRef WHERE AddressID = NEW.AddressID AND TableName = 'VENDOR' AND AddressType = 'Phys'); END;
 
 -- VendorAlert, VendorAlertType (059 VendorAlertDataManager, the alerts of 013's windows): a vendor's alerts, each of
 -- a type (1 vendor only, 2 corporate, 3 violation), shown from its active date on unless hidden.

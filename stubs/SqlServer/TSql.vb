@@ -298,7 +298,7 @@ Friend Module TSql
         Dim cur As New List(Of Tok)
         Dim curKw As String = ""
         Dim depth, caseDepth As Integer
-        Dim hasValues, hasSet As Boolean
+        Dim hasValues, hasSet, inTrigger As Boolean
         Dim words As Integer
         Dim prev As Tok = Nothing
         Dim flush = Sub()
@@ -312,7 +312,7 @@ Friend Module TSql
         For Each t In toks
             If t.Kind = TK.LParen Then depth += 1
             If t.Kind = TK.RParen Then depth -= 1
-            If depth = 0 AndAlso t.Kind = TK.Semi Then
+            If depth = 0 AndAlso t.Kind = TK.Semi AndAlso Not inTrigger Then
                 flush()
                 Continue For
             End If
@@ -322,6 +322,8 @@ Friend Module TSql
                     caseDepth += 1
                 ElseIf u = "END" AndAlso caseDepth > 0 Then
                     caseDepth -= 1
+                ElseIf u = "END" AndAlso inTrigger Then
+                    inTrigger = False
                 ElseIf caseDepth = 0 AndAlso curKw <> "" AndAlso StartsStatement(u, curKw, prev, hasValues, hasSet) Then
                     flush()
                 End If
@@ -335,6 +337,8 @@ Friend Module TSql
                 If curKw = "" Then curKw = u
                 ' CREATE TABLE (#t) ends where the next statement starts, as other statements do
                 If curKw = "CREATE" AndAlso u = "TABLE" AndAlso words = 1 Then curKw = "CREATE TABLE"
+                ' a SQLite trigger's body (BEGIN ... END) keeps its statements' semicolons
+                If curKw = "CREATE" AndAlso u = "TRIGGER" AndAlso words = 1 Then inTrigger = True
                 words += 1
             End If
             cur.Add(t)
@@ -566,7 +570,7 @@ Friend Module TSql
                                 Case "CURRENT_TIMESTAMP"
                                     L(i) = W("getdate()")
                                 Case "INSERT"
-                                    If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("INTO", "OR") Then L.Insert(nx, W("INTO "))
+                                    If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("INTO", "OR", "ON") Then L.Insert(nx, W("INTO "))
                                 Case "UPDATE"
                                     If nt IsNot Nothing AndAlso nt.IsName AndAlso UpdateFromJoin(L, nx) Then
                                         i += 1

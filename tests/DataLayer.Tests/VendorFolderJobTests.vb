@@ -37,6 +37,22 @@ Public Class VendorFolderJobTests
         Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VENDOR WHERE TRADENAME IS NULL")))
     End Sub
 
+    ''' <summary>The physical address a vendor's profile saves gives the vendor the PhysicalZipCode the rebate invoice reads (Fm3).</summary>
+    <Fact>
+    Public Sub AVendorsPhysicalAddressSavedInItsProfileIsItsPhysicalZipCode()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('302', 'Maple Market', '3002', '3')")
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("302"), GetType(VendorInfo)), VendorInfo)
+        Dim phys = info.Vendor.AddressesAndContacts.Addresses.NewAddressesRow()
+        phys.TableName = "VENDOR" : phys.TableKey = "302" : phys.AddressType = "Phys" : phys.Active = "Y"
+        phys.AddressCrossRefID = -1 : phys.AddressID = -1
+        phys.Address1 = "4 Oak Ave" : phys.City = "Springfield" : phys.StateCd = "ZZ" : phys.ZIPCode = "54321"
+        info.Vendor.AddressesAndContacts.Addresses.AddAddressesRow(phys)
+        Call ServiceInstance.VendorServices().SaveVendorInfo(Utilities.FromObjectToXML(info))
+
+        Assert.Equal("54321", central.ExecuteScalar("SELECT PhysicalZipCode FROM VENDOR WHERE VENDORID = '302'"))
+    End Sub
+
     ''' <summary>VF4: the Redemption tab's history of a vendor holds its months' redemptions of the fiscal year asked for.</summary>
     <Fact>
     Public Sub AVendorsRedemptionHistoryIsListed()
