@@ -29,4 +29,16 @@ Public Class MonthEndTests
         Assert.True(CBool(gate.Invoke(New ScheduleJobAdmin.frmEOMAdministration(), New Object() {status, #5/31/2024#})))
     End Sub
 
+    ''' <summary>J2: a WIC paid total typed into the window's amount box ($9999999999.99) passes the window's check of the entry.</summary>
+    <Fact>
+    Public Sub AWICPaidTotalTypedInTheAmountBoxIsTakenAsANumber()
+        Dim form As New ScheduleJobAdmin.frmEOMAdministration()
+        Dim field = Function(name As String) GetType(ScheduleJobAdmin.frmEOMAdministration).GetField("_" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form)
+        CType(field("radAddToSchedule"), Windows.Forms.RadioButton).Checked = True
+        CType(field("lblScheduledValue"), Windows.Forms.Label).Text = "Yes"
+        CType(field("txtWICPaidTotal"), Windows.Forms.Control).Text = "123456"
+
+        GetType(ScheduleJobAdmin.frmEOMAdministration).GetMethod("Verify", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, Nothing)
+    End Sub
+
 End Class

@@ -297,6 +297,9 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
         Public Overrides Property Text() As String
             Get
                 If Not String.IsNullOrEmpty(Mask) AndAlso Not HasInput() Then Return ""
+                ' A number edited in a digit mask ("$9999999999.99") leaves out the positions not typed in, as the
+                ' masked editor does ("$123456."), where the masked box shows them as blanks.
+                If IsNumeric AndAlso mKind = MaskKind.Text Then Return MyBase.Text.Replace(" ", "")
                 Return MyBase.Text
             End Get
             Set(ByVal value As String)
