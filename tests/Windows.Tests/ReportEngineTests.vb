@@ -54,6 +54,24 @@ Public Class ReportEngineTests
         File.Delete(output)
     End Sub
 
+    ''' <summary>Y3: the system access log (007 frmAccessLog, Print) through its shipped definition: each entry's user and time in are in the report.</summary>
+    <Fact>
+    Public Sub TheSystemAccessLogReportHoldsEachEntry()
+        Dim items As New WIC.Security.AccessLogItems()
+        Dim item As New WIC.Security.AccessLogItem()
+        item.UserId = "clinic1" : item.FullName = "Clara Clinic" : item.ApplicationStart = "6:09 PM" : item.DateUsed = #12/15/2026#
+        items.Add(item)
+        Dim output As String = Path.Combine(Path.GetTempPath(), "wic-accesslog-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Dim definition As New WicSystemAdmin.SystemAccessLogReportDefinition(items, New IReportParameter() {New ReportParameter("UserName", "Clara Clinic")})
+        definition.ReportPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Reports", "SystemAccessLog.rpt")
+
+        Dim engine As New ReportEngine()
+        engine.CreateReport(definition, New PDFOutputSettings(output))
+
+        Assert.Contains("clinic1" & vbTab & "6:09 PM" & vbTab & "Clara Clinic", File.ReadAllText(output))
+        File.Delete(output)
+    End Sub
+
     ''' <summary>P8 (state office): Actual Enrollment versus Caseload Assigned through its shipped definition: the rows and its
     ''' state totals sub-report carry the layout's field names (County for CountCode, LocalAgencyID for ServiceSiteId).</summary>
     <Fact>
