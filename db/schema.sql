@@ -2911,20 +2911,12 @@ CREATE TABLE USERPROFILE (
     PRIMARY KEY (USERID)
 );
 
--- V_EVENT_LOG_ITEMS (a view in the product; a table here): WIC/Common/Mapping/EventLogMapping.vb
-CREATE TABLE V_EVENT_LOG_ITEMS (
-    EVENTLOGID int NOT NULL,
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    PROCESSCODE varchar(255) NULL,
-    PROCESSDESCRIPTION varchar(255) NULL,
-    LOGTEXT varchar(255) NULL,
-    CREATEUSERID varchar(20) NULL,
-    CREATEDTTM datetime NULL,
-    MODIFYUSERID varchar(20) NULL,
-    MODIFYDTTM datetime NULL,
-    PRIMARY KEY (EVENTLOGID)
-);
+-- V_EVENT_LOG_ITEMS: WIC/Common/Mapping/EventLogMapping.vb (007 frmEventLogList): a view of the process event logs
+-- (EVENTLOG, where 061 frmViewLog saves each log it shows), the process named by its code.
+CREATE VIEW V_EVENT_LOG_ITEMS AS
+SELECT EVENTLOGID, AGENCYID, SERVICESITEID, PROCESSCODE, PROCESSCODE AS PROCESSDESCRIPTION, LOGTEXT, CREATEUSERID, CREATEDTTM,
+       MODIFYUSERID, MODIFYDTTM
+FROM EVENTLOG;
 
 -- WICSTATUS: WIC/Common/Mapping/WicStatusMapping.vb
 CREATE TABLE WICSTATUS (

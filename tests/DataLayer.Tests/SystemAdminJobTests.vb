@@ -38,6 +38,17 @@ Public Class SystemAdminJobTests
         Assert.False(String.IsNullOrEmpty(listed(0).ApplicationEnd))
     End Sub
 
+    ''' <summary>Y3: a process's log saved as the log window saves it is listed among the agency's event logs.</summary>
+    <Fact>
+    Public Sub AProcessLogSavedIsListedAmongTheAgencysEventLogs()
+        Dim log As New WIC.Common.EventLogItem()
+        log.AgencyId = "000" : log.ServiceSiteId = "000" : log.ProcessCode = "G" : log.LogText = "Resource schedules cleared"
+        Call New WIC.Utilities.SystemManager().SaveEventLogItem(log)
+
+        Dim listed = New WIC.Utilities.SystemManager().GetEventLogItems("000").Cast(Of WIC.Common.EventLogItem)()
+        Assert.Contains(listed, Function(i) i.LogText = "Resource schedules cleared" AndAlso i.ProcessDescription = "G")
+    End Sub
+
     <Fact>
     Public Sub AnEBTBatchFilesNextSequenceNumberIsTheOneItIsResetTo()
         Dim sequence As New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber()
