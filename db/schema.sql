@@ -2927,6 +2927,25 @@ CREATE TABLE WICSTATUS (
 
 -- ======== 047_RalrivelDataSynchronizationMIMET
 
+-- DataSyncHistory: 047 DataSynchronizationMIMETOManager.GetAllDSHistory (007 frmDataSyncHistory): an agency's clinics'
+-- check-outs and check-ins, with the columns the window shows.
+CREATE TABLE DataSyncHistory (
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    EVENTTYPEID varchar(20) NULL,
+    CHECKINDTTM datetime NULL,
+    CHECKOUTDTTM datetime NULL,
+    USERID varchar(20) NULL,
+    MACHINEID varchar(50) NULL,
+    DATABASEVERSION varchar(20) NULL,
+    SOFTWAREVERSION varchar(20) NULL,
+    WEBSERVICEURL varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL
+);
+
 -- Checkout: Mapping/CheckoutMapping.vb
 CREATE TABLE Checkout (
     ID int NOT NULL,

@@ -49,6 +49,14 @@ Public Class SystemAdminJobTests
         Assert.Contains(listed, Function(i) i.LogText = "Resource schedules cleared" AndAlso i.ProcessDescription = "G")
     End Sub
 
+    ''' <summary>Y3: the data-sync history lists the agency's shipped check-outs and check-in, newest first.</summary>
+    <Fact>
+    Public Sub TheDataSyncHistoryListsTheAgencysCheckOutsAndCheckIn()
+        Dim history As DataTable = New Ralrivel.DataSynchronizationMIMETO.DataSynchronizationMIMETOManager().GetAllDSHistory("010").Tables("DataSyncHistory")
+
+        Assert.Equal({"CLINIC-LAPTOP2", "CLINIC-LAPTOP1", "CLINIC-LAPTOP1"}, history.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("MACHINEID"))).ToArray())
+    End Sub
+
     <Fact>
     Public Sub AnEBTBatchFilesNextSequenceNumberIsTheOneItIsResetTo()
         Dim sequence As New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber()
