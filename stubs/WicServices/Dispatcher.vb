@@ -282,6 +282,8 @@ Namespace Global.WicServicesStandIn
             End If
             ' A date the client sends as text ("12/15/2026") where the manager takes a Date converts as VB converts it.
             If type Is GetType(Date) AndAlso Not element.InnerText.Contains("T") Then Return CDate(element.InnerText)
+            ' An enumeration the client sends as its number (SendLetters' letter type) where the manager takes the enumeration.
+            If type.IsEnum AndAlso Integer.TryParse(element.InnerText, Nothing) Then Return [Enum].ToObject(type, CInt(element.InnerText))
             Return Serializer(type, element.LocalName, element.NamespaceURI).Deserialize(Standalone(element))
         End Function
 

@@ -78,4 +78,20 @@ Public Class VendorFolderJobTests
         Assert.DoesNotContain("Valley Foods", ServiceInstance.VendorServices().GetWholesalers(2))
     End Sub
 
+    ''' <summary>
+    ''' VF2: a letter sent from the Letter Sent event (frmSendLetters, the letter type as its number) is saved as a Letter
+    ''' Sent event of the vendor with its letter row, and comes back to the folder as that event.
+    ''' </summary>
+    <Fact>
+    Public Sub ALetterSentIsSavedAsALetterSentEventOfTheVendor()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('315', 'Oak Market', '3')")
+
+        Dim saved = Instance.VendorServicesAgent().SaveLettersSent("315", 0, False, FollowupActivitiesTypeEnum.GeneralFollowup, "", False, VendorLetterTypeEnum.VendorApplication, Date.Today, "Application sent", EventSubTypeEnum.None, "Application")
+
+        Assert.IsType(Of VendorEvent)(saved)
+        Assert.Equal(CLng(EventsTypeEnum.LetterSent), CLng(central.ExecuteScalar("SELECT TYPE FROM EVENT WHERE VENDORID = '315'")))
+        Assert.Equal("1", CStr(central.ExecuteScalar("SELECT LETTERTYPE FROM LETTER WHERE VENDORID = '315'")))
+    End Sub
+
 End Class
