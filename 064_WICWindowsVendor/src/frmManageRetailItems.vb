@@ -87,6 +87,9 @@ Public Class frmManageRetailItems
             End With
 
             mRetailItems.PrimaryKey = pkeys
+            ' A new item is active from the start (Mono tells of the row added before the new row below it, where the
+            ' UserAddedRow handler never finds it to give it "Y").
+            mRetailItems.Columns("Active").DefaultValue = "Y"
 
             'Load Distribution Items
             mDistributionItems = Instance.VendorServicesAgent().GetDistributionItems().Tables(0)

@@ -262,4 +262,22 @@ Public Class VendorListOnlineJobTests
         Assert.Contains(lines, Function(l) l.StartsWith("DT020000371Yew Market") AndAlso l.Contains("20261130"))
     End Sub
 
+    ''' <summary>
+    ''' V11: a retail item typed into the new row of Manage Retail Items (frmManageRetailItems) is active at once, as
+    ''' the window gives a new item.
+    ''' </summary>
+    <Fact>
+    Public Sub ARetailItemTypedIntoTheNewRowIsActiveAtOnce()
+        Using form As New WIC.Windows.Vendor.frmManageRetailItems()
+            form.Show()
+            Dim grid As System.Windows.Forms.DataGridView = CType(form.GetType().GetProperty("dgvRetailItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), System.Windows.Forms.DataGridView)
+            grid.CurrentCell = grid("colDescription", grid.NewRowIndex)
+            grid.CurrentCell.Value = "Whole milk"
+            grid.CurrentCell = grid("colDescription", 0)
+
+            Dim added As DataRow = CType(grid.DataSource, DataView).Table.Select("Description = 'Whole milk'").Single()
+            Assert.Equal("Y", added("Active"))
+        End Using
+    End Sub
+
 End Class
