@@ -1314,6 +1314,13 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 -- letter routines of 064 LetterMailMergeGenerator merge them into their templates in Templates/: AP001.doc, AP005.doc).
 INSERT INTO VENDORLETTERTYPE (LETTERTYPE, LETTERNAME, LETTERDESCRIPTION, ACTIVE) VALUES ('1', 'AP001', 'Vendor Application', 'Y');
 INSERT INTO VENDORLETTERTYPE (LETTERTYPE, LETTERNAME, LETTERDESCRIPTION, ACTIVE) VALUES ('5', 'AP005', 'Waiting List Letter', 'Y');
+-- MAILMERGEFIELDS: the fields a new letter template may hold (Create New Template, uspVendorGetMailMergeFields).
+INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('VendorId');
+INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('VendorName');
+INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('StampNumber');
+INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('PhysicalAddress');
+INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('PhysicalCity');
+INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('PhysicalZipCode');
 -- VENDOR, Address, Contact and their cross references: three enrolled vendors of Capital City (the vendor list's search,
 -- the vendor folder), each with its physical address and its owner; the keys handed out next follow them (SEQNUMBERS).
 INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('101', 'Corner Grocery', '1001', '3', 2, 1, '001', '5555550201', '2', 'N', '2024-01-01', 'Y', 'Y', 'Y');

@@ -31,6 +31,14 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(1L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EVENT WHERE VENDORID = '321' AND TYPE = 51")))
     End Sub
 
+    ''' <summary>V5: Create New Template (frmCreateNewTemplate) offers the mail-merge fields, in the table it lists them from.</summary>
+    <Fact>
+    Public Sub ANewTemplateOffersTheMailMergeFields()
+        Dim fields As DataSet = Instance.VendorServicesAgent().GetMailMergeFields("clinic1", True, True, True)
+
+        Assert.Contains("VendorName", fields.Tables("MailMergeFieldItem").Rows.Cast(Of DataRow)().Select(Function(row) CStr(row("FieldName"))))
+    End Sub
+
     ''' <summary>V6: an annual training scheduled (frmScheduleGroupTraining) is saved for each vendor chosen.</summary>
     <Fact>
     Public Sub TrainingIsScheduledForEachVendorChosen()
