@@ -31,6 +31,14 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(1L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EVENT WHERE VENDORID = '321' AND TYPE = 51")))
     End Sub
 
+    ''' <summary>V5: Create New Template (frmCreateNewTemplate) offers the mail-merge fields, in the table it lists them from.</summary>
+    <Fact>
+    Public Sub ANewTemplateOffersTheMailMergeFields()
+        Dim fields As DataSet = Instance.VendorServicesAgent().GetMailMergeFields("clinic1", True, True, True)
+
+        Assert.Contains("VendorName", fields.Tables("MailMergeFieldItem").Rows.Cast(Of DataRow)().Select(Function(row) CStr(row("FieldName"))))
+    End Sub
+
     ''' <summary>V6: an annual training scheduled (frmScheduleGroupTraining) is saved for each vendor chosen.</summary>
     <Fact>
     Public Sub TrainingIsScheduledForEachVendorChosen()
@@ -260,6 +268,24 @@ Public Class VendorListOnlineJobTests
         Assert.StartsWith("HDVENDOR", lines(0))
         Assert.Contains(lines, Function(l) l.StartsWith("DT010000101Corner Grocery"))
         Assert.Contains(lines, Function(l) l.StartsWith("DT020000371Yew Market") AndAlso l.Contains("20261130"))
+    End Sub
+
+    ''' <summary>
+    ''' V11: a retail item typed into the new row of Manage Retail Items (frmManageRetailItems) is active at once, as
+    ''' the window gives a new item.
+    ''' </summary>
+    <Fact>
+    Public Sub ARetailItemTypedIntoTheNewRowIsActiveAtOnce()
+        Using form As New WIC.Windows.Vendor.frmManageRetailItems()
+            form.Show()
+            Dim grid As System.Windows.Forms.DataGridView = CType(form.GetType().GetProperty("dgvRetailItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), System.Windows.Forms.DataGridView)
+            grid.CurrentCell = grid("colDescription", grid.NewRowIndex)
+            grid.CurrentCell.Value = "Whole milk"
+            grid.CurrentCell = grid("colDescription", 0)
+
+            Dim added As DataRow = CType(grid.DataSource, DataView).Table.Select("Description = 'Whole milk'").Single()
+            Assert.Equal("Y", added("Active"))
+        End Using
     End Sub
 
 End Class
