@@ -625,13 +625,13 @@ Public Class frmMonitoringVisit
             ' A RowIndex of -1 means every row. Otherwise only the row with that index is reset.
             If (RowIndex >= 0 And r.Index <> RowIndex) Then Continue For
             If IsNVAScreen Then
-                r.Cells("SanctionPoints").Value = 0
+                r.Cells("SanctionPoints").Value = 0S
             Else
                 Dim V As WIC.Vendor.ViolationType = mViolationTypes.GetItemByID(CType(r.Cells("ViolationTypeID").Value, String))
                 If V Is Nothing Then
                     r.Cells("ViolationTypeID").Value = 0
                 Else
-                    r.Cells("SanctionPoints").Value = V.SanctionPoints
+                    r.Cells("SanctionPoints").Value = CShort(V.SanctionPoints)
                 End If
             End If
         Next
@@ -1051,6 +1051,8 @@ Public Class frmMonitoringVisit
                 Else
                     ' Closes an open edit before the NotAudited cell may be written again below.
                     If Me.dgAreasForMonitoringTraining.IsCurrentCellInEditMode Then
+                        ' Its commit re-raises CellValueChanged for the unchanged value under Mono: ignored (mLoaded is set again in the handler's Finally).
+                        mLoaded = False
                         Me.dgAreasForMonitoringTraining.EndEdit()
                     End If
                 End If
