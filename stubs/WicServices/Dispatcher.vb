@@ -35,7 +35,7 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices", {GetType(WIC.Participant.ParticipantManager), GetType(WIC.Participant.ParticipantSearch), GetType(WIC.Participant.InterviewAgencyManager)}},
             {"SecurityServices", {GetType(WIC.Security.SecurityManager)}},
             {"SystemService", {GetType(WIC.Utilities.SystemManager)}},
-            {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager), GetType(WIC.Vendor.ViolationTypeManagement), GetType(WIC.Vendor.ViolationClassification)}},
+            {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager), GetType(WIC.Vendor.ViolationTypeManagement), GetType(WIC.Vendor.ViolationClassification), GetType(WIC.Vendor.ViolationAlert)}},
             {"VendorAlertService", {GetType(WIC.Vendor.VendorAlertDataManager)}}
         }
 
@@ -60,7 +60,8 @@ Namespace Global.WicServicesStandIn
             {"VendorServices.GetSelectedVendorWithZone", "GetSelectedVendorWithZones"},
             {"VendorServices.GetZones", "GetZone"},
             {"VendorServices.SaveVendorZones", "SaveVendorZone"},
-            {"VendorServices.SendLetters", "SaveLettersSent"}
+            {"VendorServices.SendLetters", "SaveLettersSent"},
+            {"VendorServices.UpdateViolationForViolationAlertFlag", "UpdateViolationAlertFlag"}
         }
 
         ''' <summary>The client proxies' operations by service and operation name: what the client sends and reads.</summary>

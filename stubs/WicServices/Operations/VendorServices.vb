@@ -4,7 +4,8 @@
 ' work on the central database through the vendor manager and 059's violation type, monitor area and notification
 ' classes; the corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT, the vendors EBT Redemption
 ' Data picks from and its search of the EBT processor's redemptions (FOODINSTRUMENTITEMREDEEMED, by business day), the vendor
-' file sent to the processor (041's export), the retail items (064 frmManageRetailItems) and the vendors' above-50% flags (064 frmAbove50PercentVendors).
+' file sent to the processor (041's export), the retail items (064 frmManageRetailItems), the vendors' above-50% flags (064 frmAbove50PercentVendors)
+' and the vendor's violations the Event Log's violation alert check reads (036 ctlEvents.CheckViolationAlert).
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -274,6 +275,45 @@ Namespace Global.WicServicesStandIn.Operations
                 DBHelper.DatabaseConnection.Close()
             End Try
         End Sub
+
+        ''' <summary>The total sanction points of the vendor's violations, as dsViolationAlert's dtViolationCount (036
+        ''' ctlEvents.CheckViolationAlert compares it with the sanction point limit).</summary>
+        Public Function GetTotalViolations(ByVal vVendorId As String) As String
+            Return ViolationAlertData("SELECT COALESCE(SUM(SANCTIONPOINTS), 0) AS TotalSanctionPoints FROM VIOLATION WHERE VENDORID = @vendor", vVendorId, Nothing, "dtViolationCount")
+        End Function
+
+        ''' <summary>
+        ''' The vendor's violations whose type is of the classification, by occurrence (the last the latest, the one the
+        ''' check starts from), with their type and the classification's fines, disqualification lengths and subsequent
+        ''' period, as dsViolationAlert's dtViolationAlert (036 ctlEvents.CheckViolationAlert counts them into an alert).
+        ''' </summary>
+        Public Function GetViolationAlertbyClassification(ByVal vVendorId As String, ByVal vClassificationId As String) As String
+            Return ViolationAlertData("SELECT VI.VIOLATIONID AS ViolationId, VI.CATEGORY AS Category, VI.VIOLATIONTYPEID AS ViolationTypeId, " &
+                "VI.SANCTIONPOINTS AS VIOLATIONSANCTIONPOINTS, VT.DESCRIPTION AS Description, VT.CLASSIFICATION AS CLASSIFICATION, " &
+                "VT.SANCTIONPOINTS AS VIOLATIONTYPESANCTIONPOINTS, CONVERT(varchar(10), VI.OCCURREDDATE, 101) AS OCCURREDDATE, " &
+                "COALESCE(VC.FIRSTOCCURRENCEFINEAMOUNT, 0) AS FirstOCCURRENCEFINEAMOUNT, COALESCE(VC.FIRSTOCCURRENCEDISQLENGTH, 0) AS FirstOCCURRENCEDISQLENGTH, " &
+                "COALESCE(VC.SUBSEQUENTPERIOD, 0) AS SubsequentPeriod, COALESCE(VC.SECONDOCCURRENCEFINEAMOUNT, 0) AS SecondOCCURRENCEFINEAMOUNT, " &
+                "COALESCE(VC.SECONDOCCURRENCEDISQLENGTH, 0) AS SecondOCCURRENCEDISQLENGTH, COALESCE(VC.THIRDOCCURRENCEFINEAMOUNT, 0) AS ThirdOCCURRENCEFINEAMOUNT, " &
+                "COALESCE(VC.THIRDOCCURRENCEDISQLENGTH, 0) AS ThirdOCCURRENCEDISQLENGTH FROM VIOLATION VI " &
+                "JOIN VIOLATIONTYPE VT ON VT.CATEGORY = VI.CATEGORY AND VT.VIOLATIONTYPEID = VI.VIOLATIONTYPEID " &
+                "JOIN VIOLATIONCLASSIFICATION VC ON VC.VIOLATIONCLASSIFICATION = VT.CLASSIFICATION " &
+                "WHERE VI.VENDORID = @vendor AND VT.CLASSIFICATION = @class AND VI.OCCURREDDATE IS NOT NULL ORDER BY VI.OCCURREDDATE, VI.VIOLATIONID",
+                vVendorId, vClassificationId, "dtViolationAlert")
+        End Function
+
+        Private Function ViolationAlertData(ByVal sql As String, ByVal vendorId As String, ByVal classification As String, ByVal table As String) As String
+            Dim data As New WIC.Vendor.dsViolationAlert()
+            Try
+                Using command As New SqlClient.SqlCommand(sql, CType(DBHelper.DatabaseConnection, SqlClient.SqlConnection))
+                    command.Parameters.AddWithValue("@vendor", If(vendorId, ""))
+                    command.Parameters.AddWithValue("@class", If(classification, ""))
+                    Call New SqlClient.SqlDataAdapter(command).Fill(data.Tables(table))
+                End Using
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return data.GetXml()
+        End Function
 
         Private Shared Function List(ByVal values() As Integer) As String
             If values Is Nothing Then Return Nothing
