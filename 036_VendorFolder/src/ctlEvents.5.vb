@@ -350,7 +350,7 @@ Partial Public Class ctlEvents
                 ' status displays refresh.
                 OpenGenericDialog(EorF, mode, New frmTermination(mVendorInfo, ResourceManager.Icons(ResourceManager.IconResourceLocatorTypeEnum.Termination), mode), VendorInfoChangedEnum.VendorStatusChanged, True)
 
-            Case Constants.OccurrenceType.MonitoringVisit
+            Case Constants.OccurrenceType.MonitoringVisit, WIC.Vendor.EventsTypeEnum.NewVendorAuthorization
                 OpenGenericDialog(EorF, mode, New frmMonitoringVisit(mVendorInfo))
 
             Case Constants.OccurrenceType.Stamp
