@@ -78,4 +78,30 @@ Public Class VendorFolderJobTests
         Assert.DoesNotContain("Valley Foods", ServiceInstance.VendorServices().GetWholesalers(2))
     End Sub
 
+    ''' <summary>
+    ''' VF2: a monitoring visit with two violations found (frmMonitoringVisit, through a vendor agent of its own) is saved with
+    ''' both, and the Event Log's violation alert check then reads their total points and both as occurrences of their class.
+    ''' </summary>
+    <Fact>
+    Public Sub AMonitoringVisitsViolationsReachTheAlertCheck()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('351', 'Maple Market', '3')")
+        central.ExecuteNonQuery("INSERT INTO VIOLATIONCLASSIFICATION (VIOLATIONCLASSIFICATION, DESCRIPTION, SUBSEQUENTPERIOD, SECONDOCCURRENCEDISQLENGTH) VALUES ('B', 'Class B', 12, 30)")
+        central.ExecuteNonQuery("INSERT INTO VIOLATIONTYPE (CATEGORY, VIOLATIONTYPEID, DESCRIPTION, SANCTIONPOINTS, ACTIVE, CLASSIFICATION) VALUES ('Federal', '91', 'Prices not posted', 3, 'Y', 'B')")
+        central.ExecuteNonQuery("INSERT INTO VIOLATIONTYPE (CATEGORY, VIOLATIONTYPEID, DESCRIPTION, SANCTIONPOINTS, ACTIVE, CLASSIFICATION) VALUES ('State', '92', 'Ineligible items sold', 5, 'Y', 'B')")
+        Dim visit As New MonitoringVisit With {.VendorId = "351", .MonitorResourceID = 1, .VisitDate = Date.Today}
+        visit.Violations.Add(New Violation With {.VendorId = "351", .Category = "Federal", .ViolationTypeCode = "91", .IdentifiedDate = Date.Today, .OccurredDate = Now, .SanctionPoints = 3})
+        visit.Violations.Add(New Violation With {.VendorId = "351", .Category = "State", .ViolationTypeCode = "92", .IdentifiedDate = Date.Today, .OccurredDate = Now, .SanctionPoints = 5})
+
+        Dim saved = New VendorServicesAgent().SaveMonitoringVisitEvent(Date.Today, "Monitoring Visit", "11", visit)
+        Dim total As New dsViolationAlert, occurrences As New dsViolationAlert
+        total.ReadXml(New IO.StringReader(ServiceInstance.VendorServices().GetTotalViolations("351")))
+        occurrences.ReadXml(New IO.StringReader(ServiceInstance.VendorServices().GetViolationAlertbyClassification("351", "B")))
+
+        Assert.Equal(1L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EVENT WHERE VENDORID = '351' AND TYPE = 11 AND EVENTID = " & saved.EventId)))
+        Assert.Equal(8S, total.dtViolationCount(0).TotalSanctionPoints)
+        Assert.Equal({"91", "92"}, occurrences.dtViolationAlert.Select(Function(r) r.ViolationTypeId).OrderBy(Function(t) t))
+        Assert.Equal("30", occurrences.dtViolationAlert(1).SecondOCCURRENCEDISQLENGTH)
+    End Sub
+
 End Class
