@@ -7934,12 +7934,13 @@ LEFT JOIN AGENCY a ON a.AGENCYID = l.AgencyID
 LEFT JOIN SERVICESITE s ON s.AGENCYID = l.AgencyID AND s.SERVICESITEID = l.ServiceSiteID;
 
 -- V_Roles: WIC/Security/SecurityManager.GetRoles; the roles a user holds at a location (USERLOCATIONROLE), as rows of
--- Role with the user and the location they are held by.
+-- Role with the user and the location they are held by; a role no one holds is a row with neither (GetRoles leaves
+-- the role mapping on this view, which GetRoleProfile then loads a role by).
 CREATE VIEW V_Roles AS
 SELECT r.RoleID, r.RoleName, r.DESCRIPTION, r.CREATEUSERID, r.CREATEDTTM, r.MODIFYUSERID, r.MODIFYDTTM,
        ulr.USERID AS UserId, ulr.LOCATIONID AS LocationId
 FROM Role r
-INNER JOIN USERLOCATIONROLE ulr ON ulr.ROLEID = r.RoleID;
+LEFT JOIN USERLOCATIONROLE ulr ON ulr.ROLEID = r.RoleID;
 
 -- ======== 059_WICVendor
 

@@ -66,6 +66,26 @@ Public Class ManagementConsoleJobTests
     End Sub
 
     <Fact>
+    Public Sub ARoleAddedWithItsAccessLevelsIsReopenedWithThemAndAnEditedLevelIsSaved()
+        ' As frmRoleProfile's OK sends them: in Add every feature with its level, in Edit the changed row only.
+        Dim role As New WIC.Security.Role()
+        role.Name = "Intake Clerk"
+        role.Description = "Clinic intake"
+        For Each pair As Integer() In {New Integer() {149, 2}, New Integer() {102, 4}, New Integer() {300, 1}}
+            role.FeaturePermissionListItems.Add(New WIC.Security.FeaturePermissionListItem() With {.Feature = pair(0), .AccessLevel = pair(1)})
+        Next
+        Dim saved As WIC.Security.Role = Instance.SecurityServicesAgent.SaveRoleProfile(role, "clinic1")
+        Dim levels = Function() Instance.SecurityServicesAgent.GetRoleProfile(saved.RoleId).FeaturePermissionListItems.Cast(Of WIC.Security.FeaturePermissionListItem)().ToDictionary(Function(p) p.Feature, Function(p) p.AccessLevel)
+        Assert.Equal("Intake Clerk", Instance.SecurityServicesAgent.GetRoleProfile(saved.RoleId).Name)
+        Assert.Equal(New Integer() {2, 4, 1}, {levels()(149), levels()(102), levels()(300)})
+
+        saved.FeaturePermissionListItems = New WIC.Security.FeaturePermissionListItems()
+        saved.FeaturePermissionListItems.Add(New WIC.Security.FeaturePermissionListItem() With {.Feature = 102, .AccessLevel = 2})
+        Instance.SecurityServicesAgent.SaveRoleProfile(saved, "clinic1")
+        Assert.Equal(New Integer() {2, 2, 1}, {levels()(149), levels()(102), levels()(300)})
+    End Sub
+
+    <Fact>
     Public Sub TheClinicToDownloadTreeShowsTheOtherClinicsAndChecksTheOneTakenAlong()
         ' As frmClinicToDownload lists the downloadable clinics, shows the others under the first and checks a linked one.
         Dim form As New WicMgmtConsole.frmClinicToDownload()
