@@ -2382,6 +2382,35 @@ Public Class EditableDataGridView
 #Region " Column Sort Functions "
 
     ''' <summary>
+    ''' A press on another cell of the row the user is adding ends the edit first: the row then ended (EndAddedRow)
+    ''' takes its place in a sorted list, and the press, its release and its click go to that row where it now stands
+    ''' (Mono took the row that had moved under the pointer, another one, for them).
+    ''' </summary>
+    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+        mPressShift = 0
+        Dim hit As HitTestInfo = Me.HitTest(e.X, e.Y)
+        If Me.DataSource IsNot Nothing AndAlso Me.IsCurrentCellInEditMode AndAlso hit.RowIndex >= 0 AndAlso hit.RowIndex = Me.NewRowIndex AndAlso hit.RowIndex = Me.CurrentCellAddress.Y AndAlso hit.ColumnIndex <> Me.CurrentCellAddress.X Then
+            Dim added As DataRowView = TryCast(Me.Rows(hit.RowIndex).DataBoundItem, DataRowView)
+            If added IsNot Nothing AndAlso Me.EndEdit() Then
+                For Each row As DataGridViewRow In Me.Rows
+                    If TypeOf row.DataBoundItem Is DataRowView AndAlso DirectCast(row.DataBoundItem, DataRowView).Row Is added.Row Then mPressShift = Me.GetRowDisplayRectangle(row.Index, False).Y - Me.GetRowDisplayRectangle(hit.RowIndex, False).Y : Exit For
+                Next
+            End If
+        End If
+        MyBase.OnMouseDown(Shifted(e))
+    End Sub
+    Private mPressShift As Integer
+
+    Protected Overrides Sub OnMouseClick(ByVal e As MouseEventArgs)
+        MyBase.OnMouseClick(Shifted(e))
+    End Sub
+
+    Private Function Shifted(ByVal e As MouseEventArgs) As MouseEventArgs
+        Return If(mPressShift = 0, e, New MouseEventArgs(e.Button, e.Clicks, e.X, e.Y + mPressShift, e.Delta))
+    End Function
+
+
+    ''' <summary>
     ''' ColumnResort is raised only for Programmatic sort columns and only when the cursor is the
     ''' default one. A mouse-up that ends a column resize, shown with the sizing cursor, does not
     ''' resort. The base always runs through Finally.
@@ -2389,6 +2418,7 @@ Public Class EditableDataGridView
     Protected Overrides Sub OnMouseUp(e As System.Windows.Forms.MouseEventArgs)
         Dim oHitTestInfo As HitTestInfo
         Dim oColumn As DataGridViewColumn
+        e = Shifted(e)
 
         Try
             Try

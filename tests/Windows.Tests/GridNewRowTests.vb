@@ -157,4 +157,34 @@ Public Class GridNewRowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ACheckBoxClickedInTheRowBeingAddedGoesToThatRowWhereTheSortedListPutsIt()
+        ' As the adjunctive eligibility window (U4) is used: a name that sorts first typed into the new row, its Active
+        ' clicked at once.
+        Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView(), table As New DataTable()
+            table.Columns.Add("NAME", GetType(String)).AllowDBNull = False
+            table.Columns.Add("ACTIVE", GetType(Boolean))
+            table.Rows.Add("Migrant", False)
+            grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "NAME", .DataPropertyName = "NAME"})
+            grid.Columns.Add(New DataGridViewCheckBoxColumn With {.Name = "ACTIVE", .DataPropertyName = "ACTIVE"})
+            Dim clicked As String = Nothing
+            AddHandler grid.CellContentClick, Sub(sender, e) clicked = CStr(grid(0, e.RowIndex).Value)
+            form.Controls.Add(grid)
+            grid.DataSource = New DataView(table, "", "NAME ASC", DataViewRowState.CurrentRows)
+            form.Show()
+            grid.CurrentCell = grid(0, grid.NewRowIndex)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "Aaa Test"
+            grid.NotifyCurrentCellDirty(True)
+
+            Dim cell As System.Drawing.Rectangle = grid.GetCellDisplayRectangle(1, grid.NewRowIndex, False)
+            Dim press As New MouseEventArgs(MouseButtons.Left, 1, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0)
+            For Each name As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+                grid.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, New Object() {press})
+            Next
+
+            Assert.Equal("Aaa Test", clicked)
+        End Using
+    End Sub
+
 End Class
