@@ -438,6 +438,7 @@ Partial Public Class CtlReportInputBase
 
     Private Sub ClearFoodCenters()
         If Me.ShowFoodCenterListBox Then
+            lstFoodCenter.DataSource = Nothing
             lstFoodCenter.Items.Clear()
             lstFoodCenter.DisplayMember = Nothing
             lstFoodCenter.ValueMember = Nothing
