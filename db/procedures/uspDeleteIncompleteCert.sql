@@ -4,8 +4,8 @@
 -- frmCertificationStep through ParticipantServicesAgent.DeleteIncompleteCert). The manager runs the steps in one
 -- transaction, then points the member back at its latest other certification (or none), clears its pending
 -- certification and deletes the CERTCONTACT row itself.
---   1  the certification's own rows: its risk factors (RISKFACTOR), the staff e-signature of it (CERTSTAFFESIGN);
---      an initial contact linked to it is unlinked. Returns how many certifications the member has, this one
+--   1  the certification's own rows: its risk factors (RISKFACTOR), the staff e-signature of it (CERTSTAFFESIGN),
+--      its guided-script step rows (CertHistory); an initial contact linked to it is unlinked. Returns how many certifications the member has, this one
 --      included (the manager runs steps 5 and 7 only when there are others).
 --   2  / 3  the household-level step, chosen by whether a pregnant woman or infant of the household has Medicaid
 --      today (adjunctive income eligibility): nothing is stored per certification for it here, so neither removes
@@ -18,6 +18,7 @@
 SET NOCOUNT ON;
 DELETE FROM RISKFACTOR WHERE @pCode = 1 AND CERTIFICATIONID = @pCertificationId;
 DELETE FROM CERTSTAFFESIGN WHERE @pCode = 1 AND CERTIFICATIONID = @pCertificationId;
+DELETE FROM CertHistory WHERE @pCode = 1 AND CertificationID = @pCertificationId;
 UPDATE INITIALCONTACT SET CERTIFICATIONID = NULL WHERE @pCode = 1 AND CERTIFICATIONID = @pCertificationId;
 DELETE FROM PREGNANCY WHERE @pCode = 4 AND PREGNANCYID = @pPregnancyId AND @pPregnancyId > 0;
 DELETE FROM POSTPARTUMINFANT WHERE @pCode = 6 AND POSTPARTUMID = @pPostPartumId AND @pPostPartumId > 0;

@@ -136,8 +136,8 @@ Public Class CertifyJobTests
         Assert.Equal("Health Information: not done", history.Rows(1)("HEALTHINFOLINE"))
     End Sub
 
-    ''' <summary>Remove Incomplete Certification (F2, 011 frmParticipantFolder: DeleteIncompleteCert): the attempt's row goes and
-    ''' the member has none in progress; a second removal finds nothing (the folder's "was not removed").</summary>
+    ''' <summary>Remove Incomplete Certification (F2, 011 frmParticipantFolder: DeleteIncompleteCert): the attempt's row and its
+    ''' guided-script step rows go and the member has none in progress; a second removal finds nothing (the folder's "was not removed").</summary>
     <Fact>
     Public Sub AnIncompleteCertificationIsRemovedAndASecondRemovalFindsNone()
         AddHousehold("10000041")
@@ -145,11 +145,13 @@ Public Class CertifyJobTests
         Dim started = StartCertification("20000041", "C").Member.PendingCertificationId
         Dim agent = Instance.ParticipantServicesAgent()
         Assert.NotEqual(0, started)
+        Exec("INSERT INTO CertHistory (CertHistoryID, CertificationID, CertStepID, StepAcknowledged) VALUES (41, {0}, '1', 'Y'), (42, {0}, '3', 'Y')", started)
 
         Dim removed = agent.DeleteIncompleteCert("20000041")
 
         Assert.Equal(0, removed.Member.PendingCertificationId)
         Assert.Equal(0L, CLng(mServer.NewHelper().ExecuteScalar("SELECT COUNT(*) FROM CERTCONTACT WHERE CERTIFICATIONID = " & started)))
+        Assert.Equal(0L, CLng(mServer.NewHelper().ExecuteScalar("SELECT COUNT(*) FROM CertHistory WHERE CertificationID = " & started)))
         Assert.Null(agent.DeleteIncompleteCert("20000041").StateWicId)
     End Sub
 
