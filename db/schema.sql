@@ -12040,6 +12040,20 @@ CREATE TABLE VENDORGEOGRAPHICALAREAMODE (
     AREAMODE int NOT NULL
 );
 
+-- VENDORGEOGRAPHICALAREA: the custom geographic areas of vendors (VENDOR.AREAID; 059 VendorManager
+-- Get/SaveVendorGeographicalAreas through uspVendorGeographicalAreas_SELECT/_INSERT/_UPDATE/_DELETE).
+CREATE TABLE VENDORGEOGRAPHICALAREA (
+    AREAID int IDENTITY(1,1) NOT NULL,
+    NAME varchar(50) NULL,
+    DESCRIPTION varchar(50) NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AREAID)
+);
+
 -- V_FOODINSTRUMENT_DISPOSITION: Mapping/FIDispositionListItemMapping.vb (FoodInstrumentsManager.GetFoodInstrumentDisposition,
 -- the Food Instrument Disposition look-up by benefit number, member, household or vendor). In the product a view: each
 -- food instrument (its serial number the benefit number) with its set's member, dates and site, the member's name and

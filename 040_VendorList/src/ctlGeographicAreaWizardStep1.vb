@@ -123,6 +123,9 @@ Public Class ctlGeographicAreaWizardStep1
     Private Sub ConfigureCustomAreasDataGrid()
         Try
             Dim dtCustomArea As dsVendorGeographicalAreas.CustomAreasDataTable = mdsVendorGeographicalAreas.CustomAreas
+            ' The columns are added while the grid has no new row: Mono gives the new row no cell of a column added after
+            ' it, and then sizes the check box column (AllCells) over it.
+            dgvGeographicAreas.AllowUserToAddRows = False
 
             dgvGeographicAreas.Columns.Add(WIC.Windows.Common.GuiUtils.SetDGViewTextColumn(dtCustomArea.AREAIDColumn.ColumnName, 0, False, 0, "", DataGridViewContentAlignment.NotSet, DataGridViewContentAlignment.NotSet))
             dgvGeographicAreas.Columns.Add(WIC.Windows.Common.GuiUtils.SetDGViewTextColumn(dtCustomArea.NAMEColumn.ColumnName, 50, True, 50, "Area Name", DataGridViewContentAlignment.NotSet, DataGridViewContentAlignment.NotSet))
@@ -131,6 +134,7 @@ Public Class ctlGeographicAreaWizardStep1
             dgvGeographicAreas.Columns.Add(WIC.Windows.Common.GuiUtils.SetDGViewCheckBoxColumn(dtCustomArea.ACTIVEColumn.ColumnName, 15, True, 50, "Active"))
             dgvGeographicAreas.Columns.Add(WIC.Windows.Common.GuiUtils.SetDGViewTextColumn(dtCustomArea.FlagColumn.ColumnName, 0, False, 0, "", DataGridViewContentAlignment.NotSet, DataGridViewContentAlignment.NotSet))
             dgvGeographicAreas.Columns.Add(WIC.Windows.Common.GuiUtils.SetDGViewButtonColumn("Delete", 20, True, 0, ""))
+            dgvGeographicAreas.AllowUserToAddRows = True
             ' The dataset must be assigned through DSVendorGeographicalAreas before Load, because
             ' the binding and every column name lookup read it.
             mbindingSource = New BindingSource(mdsVendorGeographicalAreas, "CustomAreas")

@@ -202,6 +202,18 @@ Public Class EditableDataGridView
         End Get
     End Property
 
+    ''' <summary>
+    ''' The cell of the column of that name, found ignoring case as on .NET (Mono matches the case), in the row.
+    ''' </summary>
+    Default Public Overloads Property Item(ByVal columnName As String, ByVal rowIndex As Integer) As DataGridViewCell
+        Get
+            Return MyBase.Item(Me.Columns(columnName).Index, rowIndex)
+        End Get
+        Set(ByVal value As DataGridViewCell)
+            MyBase.Item(Me.Columns(columnName).Index, rowIndex) = value
+        End Set
+    End Property
+
     Protected Overrides Function CreateColumnsInstance() As DataGridViewColumnCollection
         Return New NamedColumns(Me)
     End Function

@@ -39,6 +39,19 @@ Public Class VendorListOnlineJobTests
         Assert.Contains("VendorName", fields.Tables("MailMergeFieldItem").Rows.Cast(Of DataRow)().Select(Function(row) CStr(row("FieldName"))))
     End Sub
 
+    ''' <summary>V12: Manage Geographic Areas (frmGeographicAreaWizard) saves an area added; it is listed again, as Send Form
+    ''' Letters lists it.</summary>
+    <Fact>
+    Public Sub AGeographicAreaAddedIsListedAgain()
+        Dim areas As New dsVendorGeographicalAreas()
+        areas.CustomAreas.AddCustomAreasRow(areas.CustomAreas.NewCustomAreasRow())
+        areas.CustomAreas(0).NAME = "East" : areas.CustomAreas(0).DESCRIPTION = "Eastern counties" : areas.CustomAreas(0).ACTIVE = "Y" : areas.CustomAreas(0).Flag = "I"
+        Instance.VendorServicesAgent().SaveVendorGeographicalAreas(areas)
+
+        Dim listed = Instance.VendorServicesAgent().GetVendorGeographicalAreas().CustomAreas.Single(Function(area) area.NAME = "East")
+        Assert.Equal("Eastern counties", listed.DESCRIPTION)
+    End Sub
+
     ''' <summary>V6: an annual training scheduled (frmScheduleGroupTraining) is saved for each vendor chosen.</summary>
     <Fact>
     Public Sub TrainingIsScheduledForEachVendorChosen()
