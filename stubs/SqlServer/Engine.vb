@@ -1,6 +1,6 @@
 ' SqlServerStandIn: a plain stand-in of the SQL Server database server for this project's runs and tests.
 ' Engine: runs a T-SQL batch statement by statement on one SQLite connection. It keeps the batch's variables
-' (DECLARE, SET, SELECT @v = ...), runs IF/ELSE and BEGIN...END, calls procedures from db/procedures/<name>.sql
+' (DECLARE, SET, SELECT @v = ...), runs IF/ELSE and BEGIN...END, raises RAISERROR's message, calls procedures from db/procedures/<name>.sql
 ' (EXEC), keeps the transaction (BEGIN TRAN, COMMIT, ROLLBACK), runs ALTER INDEX ... REBUILD as REINDEX and hands
 ' every other statement, rewritten, to SQLite, writing rows and counts as TDS tokens. #temp tables are SQLite TEMP
 ' tables of the session's connection, dropped when a pooled connection is reset; a table variable (DECLARE @t TABLE)
@@ -190,6 +190,11 @@ Friend Class Engine
                 Dim e = TSql.Rest(s)
                 If e.Any(Function(t) t.Kind <> TK.Space) Then sc.ReturnStatus = CInt(Convert.ToInt64(Scalar(e, sc), CultureInfo.InvariantCulture))
                 sc.Returned = True
+            Case "RAISERROR"
+                ' RAISERROR ('message', severity, state): the message as an error of that severity (number 50000, as SQL Server
+                ' numbers a message given in the statement).
+                Dim args = TSql.Rest(s).Where(Function(t) t.Kind = TK.Str OrElse t.Kind = TK.Num).ToList()
+                Throw New SqlError(50000, CStr(Scalar(New List(Of Tok) From {args(0)}, sc)), CByte(args(1).Text))
             Case "WHILE"
                 Throw New SqlError(40000, "The SQL Server stand-in does not run WHILE loops.")
             Case "ALTER"

@@ -357,7 +357,7 @@ Friend Module TSql
             Case "INSERT", "UPDATE", "DELETE"
                 Return p <> "ON" AndAlso p <> "FOR"
             Case "DECLARE", "EXEC", "EXECUTE", "RETURN", "PRINT", "IF", "ELSE", "WHILE", "BEGIN", "END", "COMMIT",
-                 "ROLLBACK", "SAVE", "USE", "TRUNCATE", "DROP", "CREATE", "ALTER", "GO"
+                 "ROLLBACK", "SAVE", "USE", "TRUNCATE", "DROP", "CREATE", "ALTER", "GO", "RAISERROR"
                 Return True
         End Select
         Return False

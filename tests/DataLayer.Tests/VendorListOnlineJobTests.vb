@@ -52,6 +52,19 @@ Public Class VendorListOnlineJobTests
         Assert.Equal("Eastern counties", listed.DESCRIPTION)
     End Sub
 
+    ''' <summary>V5: a custom form letter (frmVendorLetterGenerationCustom) is merged from the data of the vendors chosen, a
+    ''' column for each field of its template.</summary>
+    <Fact>
+    Public Sub ACustomLetterIsMergedWithTheVendorsFields()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('381', 'Willow Market', '3801', '3')")
+        Instance.VendorServicesAgent().CheckMailMergeFields("clinic1", "VendorName,StampNumber", Nothing, True, True, True)
+
+        Dim data As DataSet = Instance.VendorServicesAgent().GetMailMergeData("VendorName,StampNumber", "", "381", "<<USERID>>", "clinic1", Nothing)
+
+        Dim row As DataRow = data.Tables(0).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal({"381", "Willow Market", "3801"}, {CStr(row("VendorId")), CStr(row("VendorName")), CStr(row("StampNumber"))})
+    End Sub
+
     ''' <summary>V6: an annual training scheduled (frmScheduleGroupTraining) is saved for each vendor chosen.</summary>
     <Fact>
     Public Sub TrainingIsScheduledForEachVendorChosen()
