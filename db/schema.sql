@@ -9238,7 +9238,8 @@ CREATE TABLE USERESIGN (
 );
 
 -- VENDOR: Mapping/VendorComboItemMapping.vb, Mapping/VendorComboItemMappingWithStatus.vb, Mapping/VendorIdMapping.vb, Mapping/VendorMapping.vb;
--- PhysicalZipCode: 049 SupplierRebateInvoiceData (the rebate invoice's redeemed food instruments)
+-- PhysicalZipCode: 049 SupplierRebateInvoiceData (the rebate invoice's redeemed food instruments); ZONEID: its corporate
+-- parent's zone (059 VendorManager.SaveVendorZone)
 CREATE TABLE VENDOR (
     VENDORID varchar(6) NOT NULL,
     TRADENAME varchar(50) NULL,
@@ -9299,6 +9300,7 @@ CREATE TABLE VENDOR (
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     AREAID int NULL,
+    ZONEID int NULL,
     ANNUALSNAPFOODSALES int NULL,
     CERTIFICATIONDATE datetime NULL,
     AnnualAlcoholSales int NULL,
@@ -12110,3 +12112,15 @@ CREATE TABLE TemplateItem (
 CREATE TABLE VendorPriceRetail (RetailItemId int NOT NULL);
 CREATE TABLE VendorPriceRetailPending (RetailItemId int NOT NULL);
 CREATE TABLE CorporatePriceRetailPending (RetailItemId int NOT NULL);
+
+-- CORPORATEPARENTZONE: the zones of a corporate parent's vendors (059 VendorManager GetZone, SaveVendorZone, DeleteZone;
+-- VENDOR.ZONEID); CorporatePriceListPending: a corporate parent's price lists pending, by zone, by which its zones are
+-- in use (059 VendorManager.IsCorporateParentZonesUse, SaveVendorZone).
+CREATE TABLE CORPORATEPARENTZONE (
+    ZONEID int IDENTITY(1,1) NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    CORPORATEPARENTID int NULL,
+    ACTIVE varchar(1) NULL,
+    PRIMARY KEY (ZONEID)
+);
+CREATE TABLE CorporatePriceListPending (CorporateParentId int NOT NULL, ZoneId int NULL);

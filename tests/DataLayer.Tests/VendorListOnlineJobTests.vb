@@ -65,6 +65,21 @@ Public Class VendorListOnlineJobTests
         Assert.Equal({"381", "Willow Market", "3801"}, {CStr(row("VendorId")), CStr(row("VendorName")), CStr(row("StampNumber"))})
     End Sub
 
+    ''' <summary>V12: a zone added in Manage Corporate Parent Zones (frmMaintainZone) is saved with the vendor moved into it,
+    ''' who is listed in it again.</summary>
+    <Fact>
+    Public Sub AZoneAddedHoldsTheVendorChosen()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, CORPORATEPARENTID) VALUES ('391', 'Spruce Market', '3', 91)")
+        Dim zone As New dsVendorZone()
+        zone.VendorZone.ImportRow(Instance.VendorServicesAgent().GetAllVendorsWithZones(91, 0).VendorZone.FindByVendorId("391"))
+        With zone.VendorZone(0) : .Description = "Uptown" : .Active = "Y" : .CorporateParentId = "91" : .Flag = "U" : End With
+
+        Instance.VendorServicesAgent().SaveVendorZones(zone)
+
+        Dim zoneId As Integer = CInt(Instance.VendorServicesAgent().GetZones(91).Tables(0).Rows(0)("ZoneId"))
+        Assert.Equal("Spruce Market", Instance.VendorServicesAgent().GetSelectedVendorWithZone(zoneId).VendorZone.Single().TradeName)
+    End Sub
+
     ''' <summary>V6: an annual training scheduled (frmScheduleGroupTraining) is saved for each vendor chosen.</summary>
     <Fact>
     Public Sub TrainingIsScheduledForEachVendorChosen()
