@@ -9250,7 +9250,8 @@ CREATE TABLE USERESIGN (
 );
 
 -- VENDOR: Mapping/VendorComboItemMapping.vb, Mapping/VendorComboItemMappingWithStatus.vb, Mapping/VendorIdMapping.vb, Mapping/VendorMapping.vb;
--- PhysicalZipCode: 049 SupplierRebateInvoiceData (the rebate invoice's redeemed food instruments)
+-- PhysicalZipCode: 049 SupplierRebateInvoiceData (the rebate invoice's redeemed food instruments); ZONEID: its corporate
+-- parent's zone (059 VendorManager.SaveVendorZone)
 CREATE TABLE VENDOR (
     VENDORID varchar(6) NOT NULL,
     TRADENAME varchar(50) NULL,
@@ -9311,6 +9312,7 @@ CREATE TABLE VENDOR (
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     AREAID int NULL,
+    ZONEID int NULL,
     ANNUALSNAPFOODSALES int NULL,
     CERTIFICATIONDATE datetime NULL,
     AnnualAlcoholSales int NULL,
@@ -12059,6 +12061,20 @@ CREATE TABLE VENDORGEOGRAPHICALAREAMODE (
     AREAMODE int NOT NULL
 );
 
+-- VENDORGEOGRAPHICALAREA: the custom geographic areas of vendors (VENDOR.AREAID; 059 VendorManager
+-- Get/SaveVendorGeographicalAreas through uspVendorGeographicalAreas_SELECT/_INSERT/_UPDATE/_DELETE).
+CREATE TABLE VENDORGEOGRAPHICALAREA (
+    AREAID int IDENTITY(1,1) NOT NULL,
+    NAME varchar(50) NULL,
+    DESCRIPTION varchar(50) NULL,
+    ACTIVE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (AREAID)
+);
+
 -- V_FOODINSTRUMENT_DISPOSITION: Mapping/FIDispositionListItemMapping.vb (FoodInstrumentsManager.GetFoodInstrumentDisposition,
 -- the Food Instrument Disposition look-up by benefit number, member, household or vendor). In the product a view: each
 -- food instrument (its serial number the benefit number) with its set's member, dates and site, the member's name and
@@ -12115,3 +12131,15 @@ CREATE TABLE TemplateItem (
 CREATE TABLE VendorPriceRetail (RetailItemId int NOT NULL);
 CREATE TABLE VendorPriceRetailPending (RetailItemId int NOT NULL);
 CREATE TABLE CorporatePriceRetailPending (RetailItemId int NOT NULL);
+
+-- CORPORATEPARENTZONE: the zones of a corporate parent's vendors (059 VendorManager GetZone, SaveVendorZone, DeleteZone;
+-- VENDOR.ZONEID); CorporatePriceListPending: a corporate parent's price lists pending, by zone, by which its zones are
+-- in use (059 VendorManager.IsCorporateParentZonesUse, SaveVendorZone).
+CREATE TABLE CORPORATEPARENTZONE (
+    ZONEID int IDENTITY(1,1) NOT NULL,
+    DESCRIPTION varchar(50) NULL,
+    CORPORATEPARENTID int NULL,
+    ACTIVE varchar(1) NULL,
+    PRIMARY KEY (ZONEID)
+);
+CREATE TABLE CorporatePriceListPending (CorporateParentId int NOT NULL, ZoneId int NULL);

@@ -39,6 +39,47 @@ Public Class VendorListOnlineJobTests
         Assert.Contains("VendorName", fields.Tables("MailMergeFieldItem").Rows.Cast(Of DataRow)().Select(Function(row) CStr(row("FieldName"))))
     End Sub
 
+    ''' <summary>V12: Manage Geographic Areas (frmGeographicAreaWizard) saves an area added; it is listed again, as Send Form
+    ''' Letters lists it.</summary>
+    <Fact>
+    Public Sub AGeographicAreaAddedIsListedAgain()
+        Dim areas As New dsVendorGeographicalAreas()
+        areas.CustomAreas.AddCustomAreasRow(areas.CustomAreas.NewCustomAreasRow())
+        areas.CustomAreas(0).NAME = "East" : areas.CustomAreas(0).DESCRIPTION = "Eastern counties" : areas.CustomAreas(0).ACTIVE = "Y" : areas.CustomAreas(0).Flag = "I"
+        Instance.VendorServicesAgent().SaveVendorGeographicalAreas(areas)
+
+        Dim listed = Instance.VendorServicesAgent().GetVendorGeographicalAreas().CustomAreas.Single(Function(area) area.NAME = "East")
+        Assert.Equal("Eastern counties", listed.DESCRIPTION)
+    End Sub
+
+    ''' <summary>V5: a custom form letter (frmVendorLetterGenerationCustom) is merged from the data of the vendors chosen, a
+    ''' column for each field of its template.</summary>
+    <Fact>
+    Public Sub ACustomLetterIsMergedWithTheVendorsFields()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('381', 'Willow Market', '3801', '3')")
+        Instance.VendorServicesAgent().CheckMailMergeFields("clinic1", "VendorName,StampNumber", Nothing, True, True, True)
+
+        Dim data As DataSet = Instance.VendorServicesAgent().GetMailMergeData("VendorName,StampNumber", "", "381", "<<USERID>>", "clinic1", Nothing)
+
+        Dim row As DataRow = data.Tables(0).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal({"381", "Willow Market", "3801"}, {CStr(row("VendorId")), CStr(row("VendorName")), CStr(row("StampNumber"))})
+    End Sub
+
+    ''' <summary>V12: a zone added in Manage Corporate Parent Zones (frmMaintainZone) is saved with the vendor moved into it,
+    ''' who is listed in it again.</summary>
+    <Fact>
+    Public Sub AZoneAddedHoldsTheVendorChosen()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, CORPORATEPARENTID) VALUES ('391', 'Spruce Market', '3', 91)")
+        Dim zone As New dsVendorZone()
+        zone.VendorZone.ImportRow(Instance.VendorServicesAgent().GetAllVendorsWithZones(91, 0).VendorZone.FindByVendorId("391"))
+        With zone.VendorZone(0) : .Description = "Uptown" : .Active = "Y" : .CorporateParentId = "91" : .Flag = "U" : End With
+
+        Instance.VendorServicesAgent().SaveVendorZones(zone)
+
+        Dim zoneId As Integer = CInt(Instance.VendorServicesAgent().GetZones(91).Tables(0).Rows(0)("ZoneId"))
+        Assert.Equal("Spruce Market", Instance.VendorServicesAgent().GetSelectedVendorWithZone(zoneId).VendorZone.Single().TradeName)
+    End Sub
+
     ''' <summary>V6: an annual training scheduled (frmScheduleGroupTraining) is saved for each vendor chosen.</summary>
     <Fact>
     Public Sub TrainingIsScheduledForEachVendorChosen()
