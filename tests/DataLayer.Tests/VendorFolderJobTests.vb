@@ -103,7 +103,7 @@ Public Class VendorFolderJobTests
         Dim central = mServices.NewCentralHelper()
         central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('315', 'Oak Market', '3')")
 
-        Dim saved = Instance.VendorServicesAgent().SaveLettersSent("315", 0, False, FollowupActivitiesTypeEnum.GeneralFollowup, "", False, VendorLetterTypeEnum.VendorApplication, Date.Today, "Application sent", EventSubTypeEnum.None, "Application")
+        Dim saved = New VendorServicesAgent().SaveLettersSent("315", 0, False, FollowupActivitiesTypeEnum.GeneralFollowup, "", False, VendorLetterTypeEnum.VendorApplication, Date.Today, "Application sent", EventSubTypeEnum.None, "Application")
 
         Assert.IsType(Of VendorEvent)(saved)
         Assert.Equal(CLng(EventsTypeEnum.LetterSent), CLng(central.ExecuteScalar("SELECT TYPE FROM EVENT WHERE VENDORID = '315'")))

@@ -34,7 +34,7 @@ Public Class VendorListOnlineJobTests
     ''' <summary>V5: Create New Template (frmCreateNewTemplate) offers the mail-merge fields, in the table it lists them from.</summary>
     <Fact>
     Public Sub ANewTemplateOffersTheMailMergeFields()
-        Dim fields As DataSet = Instance.VendorServicesAgent().GetMailMergeFields("clinic1", True, True, True)
+        Dim fields As DataSet = New VendorServicesAgent().GetMailMergeFields("clinic1", True, True, True)
 
         Assert.Contains("VendorName", fields.Tables("MailMergeFieldItem").Rows.Cast(Of DataRow)().Select(Function(row) CStr(row("FieldName"))))
     End Sub
@@ -46,9 +46,9 @@ Public Class VendorListOnlineJobTests
         Dim areas As New dsVendorGeographicalAreas()
         areas.CustomAreas.AddCustomAreasRow(areas.CustomAreas.NewCustomAreasRow())
         areas.CustomAreas(0).NAME = "East" : areas.CustomAreas(0).DESCRIPTION = "Eastern counties" : areas.CustomAreas(0).ACTIVE = "Y" : areas.CustomAreas(0).Flag = "I"
-        Instance.VendorServicesAgent().SaveVendorGeographicalAreas(areas)
+        Call New VendorServicesAgent().SaveVendorGeographicalAreas(areas)
 
-        Dim listed = Instance.VendorServicesAgent().GetVendorGeographicalAreas().CustomAreas.Single(Function(area) area.NAME = "East")
+        Dim listed = New VendorServicesAgent().GetVendorGeographicalAreas().CustomAreas.Single(Function(area) area.NAME = "East")
         Assert.Equal("Eastern counties", listed.DESCRIPTION)
     End Sub
 
@@ -57,9 +57,9 @@ Public Class VendorListOnlineJobTests
     <Fact>
     Public Sub ACustomLetterIsMergedWithTheVendorsFields()
         mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('381', 'Willow Market', '3801', '3')")
-        Instance.VendorServicesAgent().CheckMailMergeFields("clinic1", "VendorName,StampNumber", Nothing, True, True, True)
+        Call New VendorServicesAgent().CheckMailMergeFields("clinic1", "VendorName,StampNumber", Nothing, True, True, True)
 
-        Dim data As DataSet = Instance.VendorServicesAgent().GetMailMergeData("VendorName,StampNumber", "", "381", "<<USERID>>", "clinic1", Nothing)
+        Dim data As DataSet = New VendorServicesAgent().GetMailMergeData("VendorName,StampNumber", "", "381", "<<USERID>>", "clinic1", Nothing)
 
         Dim row As DataRow = data.Tables(0).Rows.Cast(Of DataRow)().Single()
         Assert.Equal({"381", "Willow Market", "3801"}, {CStr(row("VendorId")), CStr(row("VendorName")), CStr(row("StampNumber"))})
@@ -71,13 +71,13 @@ Public Class VendorListOnlineJobTests
     Public Sub AZoneAddedHoldsTheVendorChosen()
         mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, CORPORATEPARENTID) VALUES ('391', 'Spruce Market', '3', 91)")
         Dim zone As New dsVendorZone()
-        zone.VendorZone.ImportRow(Instance.VendorServicesAgent().GetAllVendorsWithZones(91, 0).VendorZone.FindByVendorId("391"))
+        zone.VendorZone.ImportRow(New VendorServicesAgent().GetAllVendorsWithZones(91, 0).VendorZone.FindByVendorId("391"))
         With zone.VendorZone(0) : .Description = "Uptown" : .Active = "Y" : .CorporateParentId = "91" : .Flag = "U" : End With
 
-        Instance.VendorServicesAgent().SaveVendorZones(zone)
+        Call New VendorServicesAgent().SaveVendorZones(zone)
 
-        Dim zoneId As Integer = CInt(Instance.VendorServicesAgent().GetZones(91).Tables(0).Rows(0)("ZoneId"))
-        Assert.Equal("Spruce Market", Instance.VendorServicesAgent().GetSelectedVendorWithZone(zoneId).VendorZone.Single().TradeName)
+        Dim zoneId As Integer = CInt(New VendorServicesAgent().GetZones(91).Tables(0).Rows(0)("ZoneId"))
+        Assert.Equal("Spruce Market", New VendorServicesAgent().GetSelectedVendorWithZone(zoneId).VendorZone.Single().TradeName)
     End Sub
 
     ''' <summary>V6: an annual training scheduled (frmScheduleGroupTraining) is saved for each vendor chosen.</summary>
