@@ -3,7 +3,9 @@
 ' their callers: the process control dates of the financial reports (038 FNS798Statement) are 022 SystemManager's
 ' GetProcessControlInformation; whether a clinic is online (IsClinicOnline, which Select Clinic and the start ask) is
 ' what the agent's offline branch answers: not flagged offline in the database (SystemManager.ClinicIsOffline); the
-' grantees (GetGrantee, which the report dialogs read as a dsGrantee's XML) are SystemManager's GetGrantee(dsGrantee).
+' grantees (GetGrantee, which the report dialogs read as a dsGrantee's XML) are SystemManager's GetGrantee(dsGrantee);
+' the update manifest (GetUpdateManifest, whose versions WicApploader compares with its program's before an online start)
+' lists the programs deployed with the server (the program folder it was started from) and their assembly versions.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -19,6 +21,18 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function GetGrantee() As String
             Return New WIC.Utilities.SystemManager().GetGrantee(New WIC.Utilities.dsGrantee()).GetXml()
+        End Function
+
+        Public Function GetUpdateManifest() As String
+            Dim apps As New System.Text.StringBuilder()
+            For Each exe As String In System.IO.Directory.GetFiles(CStr(AppDomain.CurrentDomain.GetData("bin")), "*.exe")
+                Try
+                    Dim version As String = System.Reflection.AssemblyName.GetAssemblyName(exe).Version.ToString()
+                    apps.AppendFormat("<Application><Assemblies><ApplicationAssembly><Name>{0}</Name><Version>{1}</Version></ApplicationAssembly></Assemblies></Application>", System.Security.SecurityElement.Escape(System.IO.Path.GetFileName(exe)), version)
+                Catch ex As BadImageFormatException
+                End Try
+            Next
+            Return "<ServerManifest><Applications>" & apps.ToString() & "</Applications></ServerManifest>"
         End Function
 
     End Class
