@@ -1179,10 +1179,10 @@ Friend Module TSql
 
     ''' <summary>
     ''' The stand-in keeps dates as text 'yyyy-MM-dd HH:mm:ss.fff'; date literals the code writes ('1/15/2024',
-    ''' '2024-01-15') are brought to that form so that they compare as SQL Server compares dates.
+    ''' '2024-01-15', '2024/01/15 12:00:00 AM' as 053 mirrors a reference table) are brought to that form so that they compare as SQL Server compares dates.
     ''' </summary>
     Private ReadOnly DateLiteral As New System.Text.RegularExpressions.Regex(
-        "^'(\d{1,2}/\d{1,2}/\d{4}( \d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?( ?[AaPp][Mm])?)?|\d{4}-\d{2}-\d{2}([ T]\d{2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?)'$")
+        "^'(\d{1,2}/\d{1,2}/\d{4}( \d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?( ?[AaPp][Mm])?)?|\d{4}-\d{2}-\d{2}([ T]\d{2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?|\d{4}/\d{2}/\d{2} \d{2}:\d{2}:\d{2} [AaPp][Mm])'$")
 
     ''' <summary>A date that the code sends as a text parameter, brought to that form as a literal is.</summary>
     Public Function NormalizeDateText(ByVal s As String) As String

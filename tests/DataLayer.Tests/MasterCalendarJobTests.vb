@@ -27,6 +27,24 @@ Public Class MasterCalendarJobTests
     End Sub
 
     <Fact>
+    Public Sub ASaturdayDefinedCentrallyIsFoundByTheClinicAfterTheReferenceDataUpdateCopiesItIntoTheLocalDatabase()
+        Dim saturday As Date = mMonday.AddDays(12)
+        ServiceInstance.CalendarServices.SaveBusinessDays("010", "011", saturday, saturday, "6", "1,2,3,4,5")
+        ' An online workstation's update copies a catalogued table into its local database where the LocalDB marker is.
+        Dim marker As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(WIC.LocalCache.LocalReferenceData).Assembly.Location), "LocalDB")
+        Dim made As Boolean = Not IO.File.Exists(marker)
+        If made Then IO.File.WriteAllText(marker, "")
+        Try
+            Call New WIC.LocalCache.LocalReferenceData().GetDataView(WIC.LocalCache.LocalReferenceData.TableEnum.BusinessDay, True)
+        Finally
+            If made Then IO.File.Delete(marker)
+            IO.File.Delete(IO.Path.Combine(WIC.Common.SessionSettings.Load().LocalDataPath, "businessday.xml"))
+        End Try
+
+        Assert.Equal(1, New WIC.Calendar.CalendarManager().GetBusinessDays("010", "011", saturday, saturday).Count)
+    End Sub
+
+    <Fact>
     Public Sub ResourceSchedulesAreWrittenForAFreeResourceAndAConflictIsLoggedForABusyOne()
         mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO APPOINTMENTRESOURCE (APPOINTMENTRESOURCEID, AGENCYID, NAME, RESOURCELEVEL, APPOINTMENTSVIEWABLE, NODELETE, ACTIVE, SortOrder) VALUES (7, '010', 'Peer Counselor', 'C', 'Y', 'N', 'Y', 7)")
         Dim monday As Date = Today.AddDays(14 - CInt(Today.DayOfWeek) + 1)
