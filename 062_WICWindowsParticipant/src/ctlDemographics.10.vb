@@ -104,6 +104,11 @@ Partial Public Class ctlDemographics
 
     End Sub
 
+    ''' <summary>A participant given once the first page is set up fills it again (the folder clears its loaded flag first).</summary>
+    Protected Overrides Sub OnSetControlValues()
+        If mInitDemo1 Then LoadDemo1()
+    End Sub
+
     ''' <summary>
     ''' Copies the pages that are loaded (LoadDemo1, LoadDemo2, LoadDemo3 fill them) back into the
     ''' member, the household and the certification, field for field as those fill the controls.
