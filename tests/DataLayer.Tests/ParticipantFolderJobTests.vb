@@ -117,4 +117,23 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({"5 Elm Street", "7 Oak Street"}, agent.GetHouseholdHistorys("10000041", "Address").Cast(Of HouseholdHistory)().Select(Function(h) h.MailAddress).OrderBy(Function(a) a))
     End Sub
 
+    ''' <summary>P12: the Batch Issuance box ticked on the Demographics page (062 ctlDemographics) is read back into the member
+    ''' after the folder has given the page its participant with the page's loaded flag cleared (frmParticipantFolder).</summary>
+    <Fact>
+    Public Sub TheBatchIssuanceBoxTickedOnTheDemographicsPageIsReadBackIntoTheMember()
+        AddHousehold("10000043", "20000043", "20000044")
+        Using form As New DRALENIA.BPDS.Windows.Forms.Form(), page As New WIC.Windows.Participant.ctlDemographics()
+            Dim participant = Instance.ParticipantServicesAgent().GetParticipant("20000043")
+            page.Participant = participant
+            form.Controls.Add(page)
+            page.Initialize()
+            form.Show()
+            page.mLoadedDemo1 = False
+            page.Participant = participant
+            CType(page.Controls.Find("chkBatchIssuance", True).Single(), System.Windows.Forms.CheckBox).Checked = True
+
+            Assert.True(page.Participant.Member.IsBatchIssuance)
+        End Using
+    End Sub
+
 End Class
