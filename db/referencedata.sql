@@ -1148,6 +1148,7 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('INTERNALVNDRTYP', 'P', 'Pharmacy', 2, 'Y', 'Y', 'N');
 INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION, PERCENTOVER, BILLINGPERCENT, PERCENTOVERFORMULA, ISOVER50) VALUES (1, 'Large stores', '10', 100, 0, 'N');
 INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION, PERCENTOVER, BILLINGPERCENT, PERCENTOVERFORMULA, ISOVER50) VALUES (2, 'Small stores', '10', 100, 0, 'N');
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('PeerGroup', 2);
 -- The high-risk vendor criteria (V9 High Risk Criteria): two factors and the total (TOT) that makes a vendor high risk.
 INSERT INTO HighRiskCriteria (HighRiskCriteriaID, Name, AutoAssign, Operator, Value, Tip, Factor, Include, SortOrder, Description, Description2, ValueFormat, DefaultValue) VALUES (1, 'Redemptions above the peer group average', 'N', '>', 150, 'R1', 1, 'Y', 0, 'Average redemption per benefit above this percent of the peer group''s', '', '#0', 150);
 INSERT INTO HighRiskCriteria (HighRiskCriteriaID, Name, AutoAssign, Operator, Value, Tip, Factor, Include, SortOrder, Description, Description2, ValueFormat, DefaultValue) VALUES (2, 'Complaints', 'N', '>=', 2, 'C1', 1, 'Y', 1, 'Complaints in the fiscal year at least', '', '#0', 2);
