@@ -37,6 +37,17 @@ Public Class VendorFolderJobTests
         Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VENDOR WHERE TRADENAME IS NULL")))
     End Sub
 
+    ''' <summary>VF1: the printed Vendor Profile (Demographics tab) is read for the vendor with its physical address and status.</summary>
+    <Fact>
+    Public Sub AVendorsPrintedProfileHoldsItsAddressAndStatus()
+        Dim profile As New VendorProfileListItem
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(ServiceInstance.VendorServices().GetVendorProfile("103", New Date(2024, 1, 1), New Date(2026, 12, 31)), CObj(profile))
+
+        Assert.Equal("Capital Pharmacy", profile.TradeName)
+        Assert.Equal("3 State Street", profile.PhysicalAddress1)
+        Assert.Equal("Enrolled", profile.VendorStatus)
+    End Sub
+
     ''' <summary>The physical address a vendor's profile saves gives the vendor the PhysicalZipCode the rebate invoice reads (Fm3).</summary>
     <Fact>
     Public Sub AVendorsPhysicalAddressSavedInItsProfileIsItsPhysicalZipCode()
