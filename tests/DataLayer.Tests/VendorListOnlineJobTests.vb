@@ -127,6 +127,18 @@ Public Class VendorListOnlineJobTests
         Assert.True(vendors.Single(Function(v) v.VENDORID = "342").IsNextVisitNull())
     End Sub
 
+    ''' <summary>V8: a peer group added in Peer Group Pricing (frmPeerGroup) is saved under a key past the shipped ones.</summary>
+    <Fact>
+    Public Sub APeerGroupAddedIsSavedUnderANewKey()
+        Dim xml As String = Nothing
+        Call New Translator().toXML(New PeerGroup() With {.Description = "Pharmacies", .PercentOver = "10", .BillingPercent = 5}, xml)
+        Dim saved As New PeerGroup
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SavePeerGroup(xml), CType(saved, DRALENIA.BPDS.BusinessObject))
+
+        Assert.True(saved.PeerGroupCode > 2)
+        Assert.Equal("Pharmacies", mServices.NewCentralHelper().ExecuteScalar("SELECT DESCRIPTION FROM PEERGROUP WHERE PEERGROUP = " & saved.PeerGroupCode))
+    End Sub
+
     ''' <summary>V3: the online price survey's page (Price Survey, through 053's client) is the URL the window adds to.</summary>
     <Fact>
     Public Sub ThePriceSurveyPageIsAPlainUrl()
