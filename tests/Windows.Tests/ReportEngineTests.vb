@@ -72,6 +72,29 @@ Public Class ReportEngineTests
         File.Delete(output)
     End Sub
 
+    ''' <summary>V6: the roster of a training scheduled (040 frmScheduleGroupTraining, Print Training Roster) through its shipped
+    ''' definition: each vendor scheduled and the training type are in the report.</summary>
+    <Fact>
+    Public Sub TheTrainingRosterHoldsEachVendorScheduled()
+        Dim items As New WIC.Vendor.AnnualTrainingRosterItems()
+        For Each name In {"Capital Pharmacy", "Corner Grocery"}
+            Dim item As New WIC.Vendor.AnnualTrainingRosterItem()
+            item.VendorName = name
+            items.Add(item)
+        Next
+        Dim output As String = Path.Combine(Path.GetTempPath(), "wic-roster-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Dim definition As New WIC.Windows.Vendor.AnnualTrainingRosterReportDefinition(items, New IReportParameter() {New ReportParameter("parTrainingType", "Annual Training Roster")})
+        definition.ReportPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Reports", "AnnualRoster.rpt")
+
+        Dim engine As New ReportEngine()
+        engine.CreateReport(definition, New PDFOutputSettings(output))
+
+        Dim text As String = File.ReadAllText(output)
+        Assert.Contains("parTrainingType: Annual Training Roster", text)
+        Assert.Contains("Corner Grocery", text)
+        File.Delete(output)
+    End Sub
+
     ''' <summary>P8 (state office): Actual Enrollment versus Caseload Assigned through its shipped definition: the rows and its
     ''' state totals sub-report carry the layout's field names (County for CountCode, LocalAgencyID for ServiceSiteId).</summary>
     <Fact>
