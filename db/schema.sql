@@ -10512,16 +10512,14 @@ CREATE TABLE V_VIOLATION_SUMMARY (
     ApplyUpTo datetime NULL
 );
 
--- V_VOUCHER_BATCH_VIEW (a view in the product; a table here): Mapping/VoucherBatchViewItemMapping.vb
-CREATE TABLE V_VOUCHER_BATCH_VIEW (
-    VOUCHERBATCHID int NULL,
-    VENDORID varchar(6) NULL,
-    TRADENAME varchar(50) NULL,
-    DESCRIPTION varchar(135) NULL,
-    DATEOPENED datetime NULL,
-    DATEPOSTED datetime NULL,
-    DATECLOSED datetime NULL
-);
+-- V_VOUCHER_BATCH_VIEW (059 Mapping/VoucherBatchViewItemMapping.vb; 040 frmVRLocateBatch): each voucher batch with its
+-- vendor's name and its status (STATUSCD O, C, P) as Locate Batch names it: Open, Closed, Posted.
+CREATE VIEW V_VOUCHER_BATCH_VIEW AS
+SELECT b.VOUCHERBATCHID, b.VENDORID, v.TRADENAME,
+       CASE b.STATUSCD WHEN 'O' THEN 'Open' WHEN 'C' THEN 'Closed' WHEN 'P' THEN 'Posted' END AS DESCRIPTION,
+       b.DATEOPENED, b.DATEPOSTED, b.DATECLOSED
+FROM VOUCHERBATCH b
+LEFT JOIN VENDOR v ON v.VENDORID = b.VENDORID;
 
 -- V_VOUCHER_BATCH_VOUCHERS (a view in the product; a table here): Mapping/VoucherBatchVoucherMapping.vb
 CREATE TABLE V_VOUCHER_BATCH_VOUCHERS (

@@ -139,6 +139,20 @@ Public Class VendorListOnlineJobTests
         Assert.Equal("Pharmacies", mServices.NewCentralHelper().ExecuteScalar("SELECT DESCRIPTION FROM PEERGROUP WHERE PEERGROUP = " & saved.PeerGroupCode))
     End Sub
 
+    ''' <summary>V10: Locate Batch finds a vendor's voucher batches by status (Open, Closed) with the vendor's name.</summary>
+    <Fact>
+    Public Sub AVoucherBatchIsLocatedByItsStatus()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VOUCHERBATCH (VOUCHERBATCHID, STAMPNUMBER, VENDORID, STATUSCD, DATEOPENED) VALUES (901, '1002', '102', 'O', '2026-12-01 00:00:00.000')")
+        central.ExecuteNonQuery("INSERT INTO VOUCHERBATCH (VOUCHERBATCHID, STAMPNUMBER, VENDORID, STATUSCD, DATEOPENED) VALUES (902, '1002', '102', 'C', '2026-11-01 00:00:00.000')")
+        Dim found As New VoucherBatchViewItems
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SearchForVoucherBatches("102", "", "Closed"), found)
+
+        Assert.Equal(902, found(0).VoucherBatchID)
+        Assert.Equal("Main Street Market", found(0).TradeName)
+        Assert.Equal(1, found.Count)
+    End Sub
+
     ''' <summary>V3: the online price survey's page (Price Survey, through 053's client) is the URL the window adds to.</summary>
     <Fact>
     Public Sub ThePriceSurveyPageIsAPlainUrl()
