@@ -894,6 +894,8 @@ Public Class Form
             AddHandler DirectCast(ctl, DataGridView).CellFormatting, AddressOf ComboBoxCellFormatting
             AddHandler DirectCast(ctl, DataGridView).CellValueChanged, AddressOf ComboBoxCellValueChanged
             AddHandler DirectCast(ctl, DataGridView).EditingControlShowing, AddressOf ComboBoxEditingControlShowing
+        ElseIf TypeOf ctl Is NumericUpDown Then
+            AddHandler ctl.Validating, AddressOf NumericUpDownValidating
         End If
 
         For Each child As Control In ctl.Controls
@@ -919,6 +921,14 @@ Public Class Form
         CheckBoxRenderer.DrawCheckBox(e.Graphics, New System.Drawing.Point(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2), _
             If(e.Value & "" = column.TrueValue & "", System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal, System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal))
         e.Handled = True
+    End Sub
+    ''' <summary>
+    ''' A number typed into a NumericUpDown is taken on leaving it, as Windows does (Mono's NumericUpDown kept its old
+    ''' Value: a configuration group's typed certifications of history were saved as 0).
+    ''' </summary>
+    Private Sub NumericUpDownValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim box As NumericUpDown = DirectCast(sender, NumericUpDown), typed As Decimal
+        If Decimal.TryParse(box.Text, typed) Then box.Value = Math.Max(box.Minimum, Math.Min(box.Maximum, typed))
     End Sub
     ''' <summary>
     ''' A click toggles the value the cell had when it was pressed, as the .NET cell does before the window's
