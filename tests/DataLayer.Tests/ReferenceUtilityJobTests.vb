@@ -86,4 +86,15 @@ Public Class ReferenceUtilityJobTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AUPCOfTheNationalUPCFileIsAddedToTheAuthorizedUPCs()
+        ' As the UPC list's Import National UPC File (U1) reads a file's record and saves it, added to the current UPCs.
+        Dim path As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(path, "D10000010100000011110000301" & "Greek yogurt, 32 oz".PadRight(50) & "02" & "Cereal".PadRight(50) & "001" & "Whole grain cereal".PadRight(50) & "OZ".PadRight(10) & "0320003200" & "Ounce".PadRight(50) & "00045901" & "".PadRight(15) & "2026010120991231111N")
+        Dim records As WIC.FoodInstruments.dsNationalUPCFile = CType(GetType(WicRefUtil.frmUPCImport).GetMethod("ReadNationalUPCFile", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {path}), WIC.FoodInstruments.dsNationalUPCFile)
+        Dim upcFile As New WIC.FoodInstruments.NationalUPCFile(records)
+        upcFile.SaveNationalUPCData(True)
+        Assert.Equal(1, CInt(upcFile.DataSet.Results(0).NewUPCs))
+    End Sub
+
 End Class

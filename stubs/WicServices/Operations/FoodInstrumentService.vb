@@ -7,7 +7,7 @@
 ' FoodDistributionItemMapping reads; the EBT categories and subcategories (064 frmEBTRedemption, the EBT transaction
 ' history, 066 frmCatSubcatMaint), as the agent's offline branch loads them (050 EbtCategories), and their save
 ' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read the saved data set back); the
-' food price multipliers' save (040 frmMaintainFoodPriceMultipliers).
+' food price multipliers' save (040 frmMaintainFoodPriceMultipliers); the national UPC file's import (066 frmUPCImport).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -52,6 +52,16 @@ Namespace Global.WicServicesStandIn.Operations
             Dim data As New WIC.FoodInstruments.dsDistFoodPriceMultiplier()
             data.Merge(ds)
             Return New WIC.FoodInstruments.FoodInstrumentsManager().SaveVendorDistPriceMultiplier(data).GetXml()
+        End Function
+
+        ''' <summary>The national UPC file's import (066 frmUPCImport sends the file's records as the data set's XML, added to
+        ''' or replacing the current UPCs), by 050's NationalUPCFile; the data set with its counts, as the XML the window reads.</summary>
+        Public Function SaveNationalUPCFile(ByVal dsXML As String, ByVal appendUPCs As Boolean) As String
+            Dim data As New WIC.FoodInstruments.dsNationalUPCFile()
+            data.ReadXml(New IO.StringReader(dsXML))
+            Dim upcFile As New WIC.FoodInstruments.NationalUPCFile(data)
+            upcFile.SaveNationalUPCData(appendUPCs)
+            Return upcFile.DataSet.GetXml()
         End Function
 
         Private Shared Function AsText(ByVal mode As WIC.Common.Utilities.EBTBenefitMessageMode) As String
