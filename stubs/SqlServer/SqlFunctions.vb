@@ -306,6 +306,19 @@ Friend Module SqlFunctions
         End Function
     End Class
 
+    ' STR(number [, length [, decimals]]): the number rounded to its decimals, right-aligned in length characters
+    ' (10 and 0 by default); a number that does not fit gives length asterisks.
+    <SqliteFunction(Name:="str", Arguments:=-1, FuncType:=FunctionType.Scalar)>
+    Public Class FnStr
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            If IsNull(args(0)) Then Return DBNull.Value
+            Dim length As Integer = If(args.Length > 1, Convert.ToInt32(args(1)), 10)
+            Dim text As String = Convert.ToDouble(args(0), CultureInfo.InvariantCulture).ToString("F" & If(args.Length > 2, Convert.ToInt32(args(2)), 0), CultureInfo.InvariantCulture)
+            Return If(text.Length > length, New String("*"c, length), text.PadLeft(length))
+        End Function
+    End Class
+
     <SqliteFunction(Name:="tsql_right", Arguments:=2, FuncType:=FunctionType.Scalar)>
     Public Class FnRight
         Inherits SqliteFunction

@@ -1066,18 +1066,19 @@ Friend Module TSql
 
     ''' <summary>
     ''' T-SQL compares a string with a number as numbers (RIGHT(m, 2) >= 10), SQLite a function's text as greater than
-    ''' any number: a string function compared with a number literal is made a number (0 + f(...)).
+    ''' any number: a string function or a bracketed string expression compared with a number literal (or BETWEEN two)
+    ''' is made a number (0 + f(...), 0 + (STR(y, 4) + m)).
     ''' </summary>
     Private Sub NumberComparison(ByVal L As List(Of Tok), ByVal ctx As IRewriteContext)
         Dim k As Integer = 0
         While k < L.Count
             Dim le As Integer = PrevSig(L, k)
             Dim rs As Integer = NextSig(L, k)
-            If L(k).Kind = TK.Op AndAlso {"=", "<>", "!=", "<", ">", "<=", ">="}.Contains(L(k).Text) AndAlso le >= 0 AndAlso rs < L.Count Then
+            If (L(k).Kind = TK.Op AndAlso {"=", "<>", "!=", "<", ">", "<=", ">="}.Contains(L(k).Text) OrElse L(k).Isw("BETWEEN")) AndAlso le >= 0 AndAlso rs < L.Count Then
                 Dim f As Integer = -1
                 If L(rs).Kind = TK.Num AndAlso IsOperandEnd(L(le)) Then f = OperandStart(L, le)
                 If L(le).Kind = TK.Num Then f = rs
-                If f >= 0 AndAlso L(f).Kind = TK.Word AndAlso NextSig(L, f) < L.Count AndAlso L(NextSig(L, f)).Kind = TK.LParen AndAlso IsStringy(L, f, OperandEnd(L, f), ctx) Then
+                If f >= 0 AndAlso (L(f).Kind = TK.LParen OrElse L(f).Kind = TK.Word AndAlso NextSig(L, f) < L.Count AndAlso L(NextSig(L, f)).Kind = TK.LParen) AndAlso IsStringy(L, f, OperandEnd(L, f), ctx) Then
                     L.InsertRange(f, {New Tok(TK.Num, "0"), New Tok(TK.Op, "+")})
                     If f < k Then k += 2
                 End If

@@ -45,6 +45,32 @@ Public Class FinancialReportJobTests
         Assert.Contains(">123.45<", directShipped)
     End Sub
 
+    ''' <summary>
+    ''' Fm4: the Fund Budget workbook (statement 33333's template) of an agency-budget fund holds the actual journal
+    ''' posted to the fund in December, on the statement's food expenditure line.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFundBudgetWorkbookHoldsTheJournalPostedToTheFund()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FUND (FUNDID, FUNDNAME, FUNDPROGRAMCD, FUNDCLASSCD, FUNDSUBCLASSCD, FUNDTYPECD, FISCALYRTYPECD, FUNDSTATUSCD, BEGINFISCALPERIOD, STATECD) VALUES (9804, 'Agency budget 9804', '01', 'A', '01', 'G', 'F', 'A', 10, 'ZZ')")
+        central.ExecuteNonQuery("INSERT INTO JOURNAL (JRNLID, ACCTGYR, ACCTGPERIOD, JRNLTYPECD, USERID, JRNLSTATUSCD, JRNLDESC, VALUETYPECD) VALUES (9804, 2026, 12, 'A', 'clinic1', 'P', 'Peer counselling', 'A')")
+        central.ExecuteNonQuery("INSERT INTO JOURNALENTRY (JRNLID, JRNLENTRYSEQ, FUNDID, FINACCTCD, NATURALACCTCD, TRANDT, TRANAMT, DEBITCREDITCD, POSTPERIODIND) VALUES (9804, 1, 9804, 1, 5000, '12/15/2026', 987.65, 'D', 'N')")
+        Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Output", "FinancialStatements")
+        Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), New String() {})
+        Dim setup As AppDomainSetup = If(Type.GetType("Mono.Runtime") Is Nothing, Nothing, CType(GetType(AppDomain).GetProperty("SetupInformationNoCopy", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(AppDomain.CurrentDomain), AppDomainSetup))
+        Dim hostBase As String = AppDomain.CurrentDomain.BaseDirectory
+
+        Try
+            If setup IsNot Nothing Then setup.ApplicationBase = hostBase.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
+            Call New FundBudget With {.Fund = "9804", .FundName = "Agency budget 9804", .AccountingPeriod = "202612"}.CreateSpreadSheet()
+        Finally
+            If setup IsNot Nothing Then setup.ApplicationBase = hostBase
+        End Try
+
+        Dim workbook As String = IO.File.ReadAllText(IO.Directory.GetFiles(folder).Except(before).Single())
+        Assert.Contains(">987.65<", workbook.Substring(0, workbook.IndexOf("Budget Worksheet names")))
+    End Sub
+
     ''' <summary>Fm3, Fm4: a report's parameters (its heading) reach the window that prints it, with its rows.</summary>
     <Fact>
     Public Sub AReportsParametersReachTheWindowWithItsRows()
