@@ -30,4 +30,33 @@ Public Class ModalCloseTests
         End Using
     End Sub
 
+    ''' <summary>Issue 20: a folder closed validates its active control alone, as on Windows (Mono's close validated every
+    ''' child: the Health Information page never loaded gave 'Object reference not set' before the save prompt).</summary>
+    <Fact>
+    Public Sub AFormClosedValidatesOnlyItsActiveControl()
+        Dim validated As String = ""
+        Using folder As New DRALENIA.BPDS.Windows.Forms.Form(), active As New TextBox(), page As New Panel(), unloaded As New TextBox(), clock As New Timer()
+            page.Top = 40
+            page.Visible = False
+            page.Controls.Add(unloaded)
+            folder.Controls.Add(active)
+            folder.Controls.Add(page)
+            AddHandler active.Validating, Sub() validated &= "active "
+            AddHandler unloaded.Validating, Sub() validated &= "unloaded "
+            AddHandler folder.Shown, Sub()
+                                         active.Focus()
+                                         clock.Start()
+                                     End Sub
+            clock.Interval = 100
+            AddHandler clock.Tick, Sub()
+                                       clock.Stop()
+                                       folder.Close()
+                                   End Sub
+            AddHandler folder.FormClosed, Sub() Application.ExitThread()
+            folder.Show()
+            Application.Run()
+            Assert.Equal("active ", validated)
+        End Using
+    End Sub
+
 End Class

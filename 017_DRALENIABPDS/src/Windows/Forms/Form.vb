@@ -602,19 +602,21 @@ Public Class Form
                 Me.Focus()
             End If
         End If
-        ' &H10 is WM_CLOSE: Windows closes a modal dialog unvalidated, Mono's close validates its children first.
-        mModalClose = (m.Msg = &H10 AndAlso Modal)
+        ' &H10 is WM_CLOSE: Windows closes a modal dialog unvalidated and validates only the active control of any other
+        ' form; Mono's close validates all its children first, those of hidden pages never loaded among them.
+        mModalClose = (m.Msg = &H10)
         MyBase.WndProc(m)
         mModalClose = False
     End Sub
 
     Private mModalClose As Boolean
 
-    ''' <summary>The validation Mono's close of a modal dialog asks for first answers valid; any other call validates.</summary>
+    ''' <summary>The validation Mono's close asks for first answers valid for a modal dialog and validates only the
+    ''' controls shown of any other form (Mono's Validate of the active control alone does nothing); any other call validates.</summary>
     Public Overrides Function ValidateChildren() As Boolean
         If mModalClose Then
             mModalClose = False
-            Return True
+            Return Modal OrElse MyBase.ValidateChildren(ValidationConstraints.Selectable Or ValidationConstraints.Visible)
         End If
         Return MyBase.ValidateChildren()
     End Function
