@@ -359,7 +359,7 @@ Partial Public Class ctlHealthInformation
         End If
 
         'Calculate participant age in months.
-        Dim ParticipantAgeInMonths As Integer = DateDiff(DateInterval.Month, mParticipant.Member.DateOfBirth, CDate(uccLMPStartDate.Value))
+        Dim ParticipantAgeInMonths As Integer = DateDiff(DateInterval.Month, mParticipant.Member.DateOfBirth, CDate(uccLMPStartDatePostpartum.Value))
 
         If mParticipant.AnthropContacts Is Nothing Then
             ' This replaces mParticipant itself with a freshly loaded participant, not just its
