@@ -27,21 +27,36 @@ Public Class MasterCalendarJobTests
     End Sub
 
     <Fact>
-    Public Sub ASaturdayDefinedCentrallyIsFoundByTheClinicAfterTheReferenceDataUpdateCopiesItIntoTheLocalDatabase()
+    Public Sub ASaturdayDefinedCentrallyWithAResourceIsFoundByTheClinicAfterTheLoginsUpdateCopiesItIntoTheLocalDatabase()
         Dim saturday As Date = mMonday.AddDays(12)
         ServiceInstance.CalendarServices.SaveBusinessDays("010", "011", saturday, saturday, "6", "1,2,3,4,5")
-        ' An online workstation's update copies a catalogued table into its local database where the LocalDB marker is.
+        ServiceInstance.CalendarServices.DefineBusinessHours("010", "011", saturday, saturday, "0900", "1200", "1,2,3,4,5", "6", True)
+        ServiceInstance.CalendarServices.DefineResourceSchedules("010", "011", saturday, saturday, "1,2,3,4,5", "6", "0900", "1200", "2")
+        ' The login's update of an online workstation copies the catalogued tables into its local database where the
+        ' LocalDB marker is; it saves the settings, after which they are read from the programs' folder: they are put there.
         Dim marker As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(WIC.LocalCache.LocalReferenceData).Assembly.Location), "LocalDB")
         Dim made As Boolean = Not IO.File.Exists(marker)
+        Dim settingsFile As String = IO.Path.Combine(WIC.Common.Utilities.SettingsPath, "SessionSettings.xml")
+        Dim previous As String = If(IO.File.Exists(settingsFile), IO.File.ReadAllText(settingsFile), Nothing)
+        Dim settings As WIC.Common.SessionSettings = WIC.Common.SessionSettings.Load()
+        settings.LocalDataPath = IO.Path.Combine(IO.Path.GetTempPath(), "wic-localdata-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(settings.LocalDataPath)
         If made Then IO.File.WriteAllText(marker, "")
         Try
-            Call New WIC.LocalCache.LocalReferenceData().GetDataView(WIC.LocalCache.LocalReferenceData.TableEnum.BusinessDay, True)
+            Using writer As New IO.StreamWriter(settingsFile)
+                Call New Xml.Serialization.XmlSerializer(GetType(WIC.Common.SessionSettings)).Serialize(writer, settings)
+            End Using
+            WIC.Common.SessionSettings.Load(True)
+            Call New WIC.LocalCache.LocalReferenceData().RetrieveUpdates()
         Finally
             If made Then IO.File.Delete(marker)
-            IO.File.Delete(IO.Path.Combine(WIC.Common.SessionSettings.Load().LocalDataPath, "businessday.xml"))
+            IO.Directory.Delete(settings.LocalDataPath, True)
+            If previous Is Nothing Then IO.File.Delete(settingsFile) Else IO.File.WriteAllText(settingsFile, previous)
+            mServices.WorkOnlineAs("clinic1", "Clinic123!")
         End Try
 
         Assert.Equal(1, New WIC.Calendar.CalendarManager().GetBusinessDays("010", "011", saturday, saturday).Count)
+        Assert.Equal(2, New WIC.Calendar.CalendarManager().GetResourceSchedules("010", "011", saturday, saturday).Cast(Of WIC.Calendar.ResourceSchedule)().Single().AppointmentResourceId)
     End Sub
 
     <Fact>
