@@ -913,6 +913,10 @@ Namespace Infragistics.Win.UltraWinSchedule
 
         Public Sub New()
             MaxSelectionCount = 1
+            ' Mono's month lays each day number out whole lines only (LineLimit) in a cell one font height tall, which
+            ' the line of this machine's fonts overflows at the usual sizes, so it drew no day at all: the lines are let be.
+            Dim format As Reflection.FieldInfo = GetType(MonthCalendar).GetField("centered_format", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If format IsNot Nothing Then CType(format.GetValue(Me), StringFormat).FormatFlags = CType(format.GetValue(Me), StringFormat).FormatFlags And Not StringFormatFlags.LineLimit
         End Sub
 
         Private Sub BeginInit() Implements ISupportInitialize.BeginInit
