@@ -1150,6 +1150,15 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION, PERCENTOVER, BILLINGPERCENT, PERCENTOVERFORMULA, ISOVER50) VALUES (1, 'Large stores', '10', 100, 0, 'N');
 INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION, PERCENTOVER, BILLINGPERCENT, PERCENTOVERFORMULA, ISOVER50) VALUES (2, 'Small stores', '10', 100, 0, 'N');
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('PeerGroup', 2);
+-- The peer groups' selection variables (064 frmPeerGroupAssessmentOptions: one a category, in its order).
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (1, 'Sales Volume', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (2, 'WIC Sales', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (3, 'Number of Cash Registers', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (4, 'Square Footage', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (5, 'Geographic Area', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (6, 'Type of Store', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (7, 'Scanners', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (8, 'Above 50%', 'Y');
 -- The high-risk vendor criteria (V9 High Risk Criteria): two factors and the total (TOT) that makes a vendor high risk.
 INSERT INTO HighRiskCriteria (HighRiskCriteriaID, Name, AutoAssign, Operator, Value, Tip, Factor, Include, SortOrder, Description, Description2, ValueFormat, DefaultValue) VALUES (1, 'Redemptions above the peer group average', 'N', '>', 150, 'R1', 1, 'Y', 0, 'Average redemption per benefit above this percent of the peer group''s', '', '##0', 150);
 INSERT INTO HighRiskCriteria (HighRiskCriteriaID, Name, AutoAssign, Operator, Value, Tip, Factor, Include, SortOrder, Description, Description2, ValueFormat, DefaultValue) VALUES (2, 'Complaints', 'N', '>=', 2, 'C1', 1, 'Y', 1, 'Complaints in the fiscal year at least', '', '#0', 2);

@@ -8841,6 +8841,33 @@ CREATE TABLE PEERGROUP (
     PRIMARY KEY (PEERGROUP)
 );
 
+-- PEERGROUPVARIABLE: the selection variables a peer group's assessment options list, in the order of 064
+-- frmPeerGroupAssessmentOptions' categories (059 VendorManager.GetPeerGroupAssessmentOptions through GetPeerGroupOptions,
+-- dsPeerGroupOptions.PeerGroupVariable).
+CREATE TABLE PEERGROUPVARIABLE (
+    VariableID decimal(18,0) NOT NULL,
+    Description varchar(50) NULL,
+    Active varchar(1) NULL,
+    PRIMARY KEY (VariableID)
+);
+
+-- PEERGROUPVARIABLEVALUE: a peer group's assessment option of each variable (059 VendorManager
+-- Get/SavePeerGroupAssessmentOptions, dsPeerGroupOptions.PeerGroupVariableValue).
+CREATE TABLE PEERGROUPVARIABLEVALUE (
+    PeerGroup decimal(18,0) NOT NULL,
+    VariableID decimal(18,0) NOT NULL,
+    Include varchar(1) NULL,
+    Priority int NULL,
+    MinimumValue decimal(18,2) NULL,
+    MaximumValue decimal(18,2) NULL,
+    SingleValue varchar(50) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateUserDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (PeerGroup, VariableID)
+);
+
 -- PEERGROUPFOODITEMHISTORY: Mapping/PeerGroupFoodItemHistoryMapping.vb
 CREATE TABLE PEERGROUPFOODITEMHISTORY (
     PEERGROUP varchar(2) NOT NULL,

@@ -605,9 +605,10 @@ Friend Module TSql
     End Function
 
     ''' <summary>
-    ''' The result columns written CAST(x AS bit) or CONVERT(bit, x) (rewritten: tsql_convert('bit', ...)), or as decimal
-    ''' or numeric, and named by an alias, in a statement or a view's definition, with their types: SQL Server gives such
-    ''' a column as a bit or a decimal, while SQLite knows a column's type only when it is read straight from a table column.
+    ''' The result columns written CAST(x AS bit) or CONVERT(bit, x) (rewritten: tsql_convert('bit', ...)), or as decimal,
+    ''' numeric, char or varchar, and named by an alias, in a statement or a view's definition, with their types: SQL Server
+    ''' gives such a column as a bit, a decimal or text (of no rows or nulls too), while SQLite knows a column's type only
+    ''' when it is read straight from a table column.
     ''' </summary>
     Public Function CastColumns(ByVal L As List(Of Tok)) As Dictionary(Of String, String)
         Dim r As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
@@ -617,7 +618,7 @@ Friend Module TSql
             Dim open As Integer = NextSig(L, k)
             If open >= L.Count OrElse L(open).Kind <> TK.LParen Then Continue For
             Dim typ As Integer = NextSig(L, open)
-            If typ >= L.Count OrElse L(typ).Kind <> TK.Str OrElse Not {"bit", "decimal", "numeric"}.Contains(L(typ).Text.Trim("'"c).Split("("c)(0).Trim().ToLowerInvariant()) Then Continue For
+            If typ >= L.Count OrElse L(typ).Kind <> TK.Str OrElse Not {"bit", "decimal", "numeric", "char", "varchar", "nchar", "nvarchar"}.Contains(L(typ).Text.Trim("'"c).Split("("c)(0).Trim().ToLowerInvariant()) Then Continue For
             Dim a As Integer = NextSig(L, MatchParen(L, open))
             Dim saidAs As Boolean = a < L.Count AndAlso L(a).Isw("AS")
             If saidAs Then a = NextSig(L, a)
