@@ -1219,6 +1219,9 @@ INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, INBOUNDFOLDER) VAL
 -- system LetterArchive), below the programs' folder; start.sh makes it.
 INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, OUTBOUNDFOLDER) VALUES ('BatchIssue', 'LetterArchive', 'localhost', 'LetterArchive');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('FileArchivePath', 'EBT/Archive');
+-- The default settings of the UPC MAR calculation (040 frmMARManagement shows the row in force, Reset Default Values the
+-- first): every 30 days over the last 90, at least 5 claims, 2 standard deviations above the mean, 15% tolerance.
+INSERT INTO EBTMARVARIABLE (EBTMARVARIABLEID, DAYSBETWEENRECALCULATIONS, DAYSINPASTTOEVALUATE, MINCLAIMSBEFOREACCEPT, MAXPERCENTTOLERANCE, STDDEVABOVEMEAN, LASTMARCALCULATION, CREATEUSERID, CREATEDTTM) VALUES (1, 30, 90, 5, 0.15, 2, '2024-01-01', 'SYSTEM', '2024-01-01');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('QUALATIAReturnFileServiceInterval', '15');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('EBTReconciliationDaysBack', '30');
 -- The EBT batch files sent to the processor (041 BatchProcessManager.SendEbtBatchFiles, VendorList's Send EBT Vendor

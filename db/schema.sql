@@ -10809,6 +10809,24 @@ CREATE TABLE MIDCERTIFICATION (
     PRIMARY KEY (MidCertificationID)
 );
 
+-- EBTMARVARIABLE: the settings of the UPC maximum allowed reimbursement (MAR) calculation, a row each time they are
+-- saved, the lowest id the defaults and the highest the one in force (059 EBTMARVariables.LoadMARVariables/SaveMARVariables,
+-- 040 frmMARManagement).
+CREATE TABLE EBTMARVARIABLE (
+    EBTMARVARIABLEID int NOT NULL,
+    DAYSBETWEENRECALCULATIONS int NULL,
+    DAYSINPASTTOEVALUATE int NULL,
+    MINCLAIMSBEFOREACCEPT int NULL,
+    MAXPERCENTTOLERANCE float NULL,
+    STDDEVABOVEMEAN float NULL,
+    LASTMARCALCULATION datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EBTMARVARIABLEID)
+);
+
 -- EBTFOODCATSUBCATEGORY: the EBT food categories and subcategories (050 EbtCategories.LoadCatSubcats/SaveCatSubcats,
 -- NationalUPCFile.SaveCatSubcatData, 059 EbtManager); codes are the key, the descriptions and unit are the
 -- processor's, Active 'N' takes a pair out of use (NULL reads as 'Y').

@@ -5,7 +5,8 @@
 ' classes; the corporate parents' list (064 frmCorporateParents) from V_CORPORATEPARENT, the vendors EBT Redemption
 ' Data picks from and its search of the EBT processor's redemptions (FOODINSTRUMENTITEMREDEEMED, by business day), the vendor
 ' file sent to the processor (041's export), the retail items (064 frmManageRetailItems), the vendors' above-50% flags (064 frmAbove50PercentVendors)
-' and the vendor's violations the Event Log's violation alert check reads (036 ctlEvents.CheckViolationAlert).
+' the vendor's violations the Event Log's violation alert check reads (036 ctlEvents.CheckViolationAlert) and the settings
+' of the UPC MAR calculation (040 frmMARManagement, by 059's EBTMARVariables).
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -51,6 +52,24 @@ Namespace Global.WicServicesStandIn.Operations
             Dim xml As String = Nothing
             Call New Translator().WriteXMLResponse(New WIC.Vendor.VendorManager().GetPreviousVendorPrice(vendorId, pricelistdate), xml)
             Return xml
+        End Function
+
+        ''' <summary>The settings of the UPC MAR calculation, every row saved (040 frmMARManagement, frmMAROverride,
+        ''' frmMARApproval read the one in force), by 059's EBTMARVariables; as the XML the windows read into dsEBTMARVariables.</summary>
+        Public Function GetEBTMARVariables() As String
+            Dim variables As New WIC.Vendor.EBTMARVariables(New WIC.Vendor.dsEBTMARVariables())
+            variables.LoadMARVariables()
+            Return variables.DataSet.GetXml()
+        End Function
+
+        ''' <summary>The settings of the UPC MAR calculation saved (040 frmMARManagement sends dsEBTMARVariables with the new
+        ''' row flagged I), by 059's EBTMARVariables; the data set saved, as the XML the window reads back.</summary>
+        Public Function SaveEBTMARVariables(ByVal dsXML As String) As String
+            Dim data As New WIC.Vendor.dsEBTMARVariables()
+            data.ReadXml(New IO.StringReader(dsXML))
+            Dim variables As New WIC.Vendor.EBTMARVariables(data)
+            variables.SaveMARVariables()
+            Return variables.DataSet.GetXml()
         End Function
 
         ''' <summary>
