@@ -170,7 +170,9 @@ Public Class NumericUpDownCell
         MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         ' The grid's single EditingControl instance is reused, so every setting is written
         ' again here rather than relying on earlier values.
-        ctl = CType(DataGridView.EditingControl, NumericUpDownEditingControl)
+        ctl = TryCast(DataGridView.EditingControl, NumericUpDownEditingControl)
+        ' Mono's grid edits every text box cell in its own text box, whatever EditType names: the value is then typed there.
+        If ctl Is Nothing Then Return
         ' Maximum is set before Minimum. If Minvalue exceeds Maxvalue, NumericUpDown raises
         ' Maximum to match, so the minimum wins.
         ctl.Maximum = mMaxvalue
