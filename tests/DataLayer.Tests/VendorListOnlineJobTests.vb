@@ -355,4 +355,53 @@ Public Class VendorListOnlineJobTests
         End Using
     End Sub
 
+    ''' <summary>V13: Capture Vendor Manager Signature (frmCaptureVendorManagerSignature) finds no signature of a staff
+    ''' member who has none, and the one saved once captured.</summary>
+    <Fact>
+    Public Sub AManagersSignatureIsNoneUntilOneIsSaved()
+        Dim agent As New VendorServicesAgent()
+        Assert.Null(agent.GetUserSignature("manager7"))
+
+        Using ink As New System.Drawing.Bitmap(40, 10)
+            agent.SaveUserSignature(New UserSignature With {.UserId = "manager7", .CreateUserId = "manager7", .SignatureImage = ink})
+        End Using
+
+        Dim saved As UserSignature = agent.GetUserSignature("manager7")
+        Assert.Equal(New System.Drawing.Size(40, 10), saved.SignatureImage.Size)
+    End Sub
+
+    ''' <summary>V8: a peer group's assessment options (frmPeerGroupAssessmentOptions) are saved for it alone: the eight
+    ''' selection variables are offered to both peer groups, the sales volume range saved for Small stores only.</summary>
+    <Fact>
+    Public Sub APeerGroupsAssessmentOptionsAreSavedForItAlone()
+        Dim agent As New VendorServicesAgent()
+        Dim small As dsPeerGroupOptions = agent.GetPeerGroupAssessmentOptions(2)
+        Dim row = small.PeerGroupVariableValue.NewPeerGroupVariableValueRow()
+        row.PeerGroup = 2 : row.VariableID = small.PeerGroupVariable(0).VariableID : row.Include = "Y" : row.Priority = 1 : row.MinimumValue = 1000 : row.MaximumValue = 50000
+        small.PeerGroupVariableValue.AddPeerGroupVariableValueRow(row)
+
+        agent.SavePeerGroupAssessmentOptions(small)
+
+        Assert.Equal(50000D, agent.GetPeerGroupAssessmentOptions(2).PeerGroupVariableValue.Single().MaximumValue)
+        Dim large As dsPeerGroupOptions = agent.GetPeerGroupAssessmentOptions(1)
+        Assert.Equal(8, large.PeerGroupVariable.Count)
+        Assert.Empty(large.PeerGroupVariableValue)
+    End Sub
+
+    ''' <summary>V8: Manage UPC MAR (frmMARManagement) saves new calculation settings over the defaults, which stay to reset to.</summary>
+    <Fact>
+    Public Sub NewMarSettingsAreSavedOverTheDefaults()
+        Dim settings As New EBTMARVariables(New dsEBTMARVariables())
+        settings.DataSet.ReadXml(New IO.StringReader(ServiceInstance.VendorServices().GetEBTMARVariables()))
+        settings.AddEBTMARVariableRow(14, 60, 5, 2.0, settings.MarVariables(False).LastMARCalculation, 0.15)
+        Dim xml As String = Nothing
+        Call New WIC.Common.DataSetTranslator().WriteXMLResponse(settings.DataSet, xml, "", "")
+
+        ServiceInstance.VendorServices().SaveEBTMARVariables(xml)
+
+        settings = New EBTMARVariables(New dsEBTMARVariables())
+        settings.DataSet.ReadXml(New IO.StringReader(ServiceInstance.VendorServices().GetEBTMARVariables()))
+        Assert.Equal({14, 30}, {settings.MarVariables(False).DaysBetweenRecalculations, settings.MarVariables(True).DaysBetweenRecalculations})
+    End Sub
+
 End Class
