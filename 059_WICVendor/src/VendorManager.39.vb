@@ -249,7 +249,7 @@ Partial Public Class VendorManager
         Dim strSQL As String = "SELECT Max(VendorID) FROM Vendor WHERE VendorID LIKE 'P%'"
 
         Try
-            PVendorID = DBHelper.ExecuteScalar(strSQL)
+            PVendorID = String.Empty & DBHelper.ExecuteScalar(strSQL)
             If String.IsNullOrEmpty(PVendorID) Then
                 PVendorID = "P00001"
             Else

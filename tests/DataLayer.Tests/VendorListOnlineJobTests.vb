@@ -404,4 +404,11 @@ Public Class VendorListOnlineJobTests
         Assert.Equal({14, 30}, {settings.MarVariables(False).DaysBetweenRecalculations, settings.MarVariables(True).DaysBetweenRecalculations})
     End Sub
 
+    ''' <summary>V13: Manage Web Access opened with no vendor listed (a new online applicant) takes the next applicant id,
+    ''' the first one where there is none yet.</summary>
+    <Fact>
+    Public Sub ANewOnlineApplicantTakesTheNextApplicantId()
+        Assert.Matches("^P[0-9]{5}$", ServiceInstance.VendorServices().GetNextPVendorID())
+    End Sub
+
 End Class
