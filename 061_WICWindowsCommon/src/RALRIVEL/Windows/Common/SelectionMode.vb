@@ -16,7 +16,7 @@ Public Enum SelectionMode
     FullRowSelect = SingleSelect
     [Select] = SingleSelect
     Multi = MultiSelect
-    None = NoSelect
+    None = SingleSelect
     Browse = NoSelect
     Multiple = MultiSelect
     CompleteRow = SingleSelect
