@@ -1151,6 +1151,15 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION, PERCENTOVER, BILLINGPERCENT, PERCENTOVERFORMULA, ISOVER50) VALUES (1, 'Large stores', '10', 100, 0, 'N');
 INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION, PERCENTOVER, BILLINGPERCENT, PERCENTOVERFORMULA, ISOVER50) VALUES (2, 'Small stores', '10', 100, 0, 'N');
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('PeerGroup', 2);
+-- The peer groups' selection variables (064 frmPeerGroupAssessmentOptions: one a category, in its order).
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (1, 'Sales Volume', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (2, 'WIC Sales', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (3, 'Number of Cash Registers', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (4, 'Square Footage', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (5, 'Geographic Area', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (6, 'Type of Store', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (7, 'Scanners', 'Y');
+INSERT INTO PEERGROUPVARIABLE (VariableID, Description, Active) VALUES (8, 'Above 50%', 'Y');
 -- The high-risk vendor criteria (V9 High Risk Criteria): two factors and the total (TOT) that makes a vendor high risk.
 INSERT INTO HighRiskCriteria (HighRiskCriteriaID, Name, AutoAssign, Operator, Value, Tip, Factor, Include, SortOrder, Description, Description2, ValueFormat, DefaultValue) VALUES (1, 'Redemptions above the peer group average', 'N', '>', 150, 'R1', 1, 'Y', 0, 'Average redemption per benefit above this percent of the peer group''s', '', '##0', 150);
 INSERT INTO HighRiskCriteria (HighRiskCriteriaID, Name, AutoAssign, Operator, Value, Tip, Factor, Include, SortOrder, Description, Description2, ValueFormat, DefaultValue) VALUES (2, 'Complaints', 'N', '>=', 2, 'C1', 1, 'Y', 1, 'Complaints in the fiscal year at least', '', '#0', 2);
@@ -1211,6 +1220,9 @@ INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, INBOUNDFOLDER) VAL
 -- system LetterArchive), below the programs' folder; start.sh makes it.
 INSERT INTO COMMREQUEST (PROCESSNAME, SYSTEMNAME, SERVERNAME, OUTBOUNDFOLDER) VALUES ('BatchIssue', 'LetterArchive', 'localhost', 'LetterArchive');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('FileArchivePath', 'EBT/Archive');
+-- The default settings of the UPC MAR calculation (040 frmMARManagement shows the row in force, Reset Default Values the
+-- first): every 30 days over the last 90, at least 5 claims, 2 standard deviations above the mean, 15% tolerance.
+INSERT INTO EBTMARVARIABLE (EBTMARVARIABLEID, DAYSBETWEENRECALCULATIONS, DAYSINPASTTOEVALUATE, MINCLAIMSBEFOREACCEPT, MAXPERCENTTOLERANCE, STDDEVABOVEMEAN, LASTMARCALCULATION, CREATEUSERID, CREATEDTTM) VALUES (1, 30, 90, 5, 0.15, 2, '2024-01-01', 'SYSTEM', '2024-01-01');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('QUALATIAReturnFileServiceInterval', '15');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('EBTReconciliationDaysBack', '30');
 -- The EBT batch files sent to the processor (041 BatchProcessManager.SendEbtBatchFiles, VendorList's Send EBT Vendor

@@ -8841,6 +8841,33 @@ CREATE TABLE PEERGROUP (
     PRIMARY KEY (PEERGROUP)
 );
 
+-- PEERGROUPVARIABLE: the selection variables a peer group's assessment options list, in the order of 064
+-- frmPeerGroupAssessmentOptions' categories (059 VendorManager.GetPeerGroupAssessmentOptions through GetPeerGroupOptions,
+-- dsPeerGroupOptions.PeerGroupVariable).
+CREATE TABLE PEERGROUPVARIABLE (
+    VariableID decimal(18,0) NOT NULL,
+    Description varchar(50) NULL,
+    Active varchar(1) NULL,
+    PRIMARY KEY (VariableID)
+);
+
+-- PEERGROUPVARIABLEVALUE: a peer group's assessment option of each variable (059 VendorManager
+-- Get/SavePeerGroupAssessmentOptions, dsPeerGroupOptions.PeerGroupVariableValue).
+CREATE TABLE PEERGROUPVARIABLEVALUE (
+    PeerGroup decimal(18,0) NOT NULL,
+    VariableID decimal(18,0) NOT NULL,
+    Include varchar(1) NULL,
+    Priority int NULL,
+    MinimumValue decimal(18,2) NULL,
+    MaximumValue decimal(18,2) NULL,
+    SingleValue varchar(50) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateUserDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (PeerGroup, VariableID)
+);
+
 -- PEERGROUPFOODITEMHISTORY: Mapping/PeerGroupFoodItemHistoryMapping.vb
 CREATE TABLE PEERGROUPFOODITEMHISTORY (
     PEERGROUP varchar(2) NOT NULL,
@@ -10780,6 +10807,24 @@ CREATE TABLE MIDCERTIFICATION (
     ModifyUserID varchar(20) NULL,
     ModifyDTTM datetime NULL,
     PRIMARY KEY (MidCertificationID)
+);
+
+-- EBTMARVARIABLE: the settings of the UPC maximum allowed reimbursement (MAR) calculation, a row each time they are
+-- saved, the lowest id the defaults and the highest the one in force (059 EBTMARVariables.LoadMARVariables/SaveMARVariables,
+-- 040 frmMARManagement).
+CREATE TABLE EBTMARVARIABLE (
+    EBTMARVARIABLEID int NOT NULL,
+    DAYSBETWEENRECALCULATIONS int NULL,
+    DAYSINPASTTOEVALUATE int NULL,
+    MINCLAIMSBEFOREACCEPT int NULL,
+    MAXPERCENTTOLERANCE float NULL,
+    STDDEVABOVEMEAN float NULL,
+    LASTMARCALCULATION datetime NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (EBTMARVARIABLEID)
 );
 
 -- EBTFOODCATSUBCATEGORY: the EBT food categories and subcategories (050 EbtCategories.LoadCatSubcats/SaveCatSubcats,
