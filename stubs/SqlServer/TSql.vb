@@ -406,6 +406,7 @@ Friend Module TSql
         SelectInto(L)
         SelectAssignedNames(L)
         ForXmlPath(L)
+        UnionOperandParens(L)
         Dim limits As New List(Of KeyValuePair(Of Integer, String))
         Dim depth As Integer = 0
         Dim isCreateTable As Boolean = FirstWord(L) = "CREATE" AndAlso FirstWord(L, 1) = "TABLE"
@@ -942,6 +943,21 @@ Friend Module TSql
     ''' tsql_dateplus(a, b); string + string stays a concatenation. A datetime + a number adds days (dateValue + 1),
     ''' where a datetime is also a name the statement gives a datetime (select @firstOfMonth as dateValue).
     ''' </summary>
+    ''' <summary>
+    ''' T-SQL takes a query of a UNION in parentheses, UNION (SELECT ...); SQLite takes it bare: the parentheses go.
+    ''' </summary>
+    Private Sub UnionOperandParens(ByVal L As List(Of Tok))
+        For k = 0 To L.Count - 1
+            If Not L(k).Isw("UNION") Then Continue For
+            Dim open As Integer = NextSig(L, k)
+            If open < L.Count AndAlso L(open).Isw("ALL") Then open = NextSig(L, open)
+            If open >= L.Count OrElse L(open).Kind <> TK.LParen OrElse NextSig(L, open) >= L.Count OrElse Not L(NextSig(L, open)).Isw("SELECT") Then Continue For
+            Dim close As Integer = MatchParen(L, open)
+            L(close) = New Tok(TK.Space, " ")
+            L(open) = New Tok(TK.Space, " ")
+        Next
+    End Sub
+
     Private Sub DatePlus(ByVal L As List(Of Tok), ByVal ctx As IRewriteContext)
         Dim dateNames As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
         For a = 0 To L.Count - 1
@@ -1079,6 +1095,10 @@ Friend Module TSql
                 If L(rs).Kind = TK.Num AndAlso IsOperandEnd(L(le)) Then f = OperandStart(L, le)
                 If L(le).Kind = TK.Num Then f = rs
                 If f >= 0 AndAlso (L(f).Kind = TK.LParen OrElse L(f).Kind = TK.Word AndAlso NextSig(L, f) < L.Count AndAlso L(NextSig(L, f)).Kind = TK.LParen) AndAlso IsStringy(L, f, OperandEnd(L, f), ctx) Then
+                    ' the last of a chain a || b: the whole chain is the number (|| binds before +)
+                    While f < k AndAlso PrevSig(L, f) > 0 AndAlso L(PrevSig(L, f)).Kind = TK.Op AndAlso L(PrevSig(L, f)).Text = "||"
+                        f = OperandStart(L, PrevSig(L, PrevSig(L, f)))
+                    End While
                     L.InsertRange(f, {New Tok(TK.Num, "0"), New Tok(TK.Op, "+")})
                     If f < k Then k += 2
                 End If

@@ -81,4 +81,20 @@ Public Class FinancialReportJobTests
         Assert.Contains(data.GetReportParameters(), Function(p) p.Name = "parReportHeading" AndAlso CStr(p.Value) = "State WIC Office")
     End Sub
 
+    ''' <summary>
+    ''' Fm4: the fund management summary of the federal fiscal year holds the budget posted to the fund's financial
+    ''' account on the natural account chosen.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFundManagementSummaryHoldsTheBudgetPostedOnTheNaturalAccount()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO FINANCIALACCOUNTSUMMARY (FUNDID, FINACCTCD, NATURALACCTCD, ACCTGYR, ACCTGPERIOD, VALUETYPECD, SUMMARYAMT) VALUES (1, 1, 5000, 2030, 11, 'B', 4321)")
+        Dim data As New WIC.Reporting.ReportData()
+        Dim xml As String = ServiceInstance.FinancialServices().GetFundManagementSummaryReportData(WIC.Common.InvokedFromTypeEnum.UserInterface, "2031", 5000, "Food expenditure", "State WIC Office")
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(xml, CType(data, Object))
+
+        Dim row As DataRow = data.GetReportData().Tables("FundMgmtSummary_ttx").Rows.Cast(Of DataRow)().Single()
+        Assert.Equal("WIC food grant", CStr(row("FUND_NAME")))
+        Assert.Equal(4321.0, CDbl(row("SUMMARY_AMT")))
+    End Sub
+
 End Class

@@ -3,7 +3,8 @@
 ' (038 FinancialManagement): printing a rebate invoice asks whether the supplier has an invoice for the period
 ' (049 DBRebateInvoice), builds the invoice (049 SupplierRebateInvoiceData) with its breastfed counts, and gets the
 ' invoice's and its cover letter's report data (049 RptRebateInvoice) in two calls joined by the invoice table's name;
-' the FNS-798 workbook's queries (049 FinancialManager.GetDataset) as text; the supplier rebate report (049 SupplierRebate).
+' the FNS-798 workbook's queries (049 FinancialManager.GetDataset) as text; the supplier rebate report (049 SupplierRebate);
+' the fund management summary (049 FundMgmtSummary) of a federal fiscal year and natural account.
 
 Imports WIC.FinancialManagement
 
@@ -70,6 +71,29 @@ Namespace Global.WicServicesStandIn.Operations
         ''' <summary>The supplier rebate report of the month (yyyymm) for the supplier (049 SupplierRebate).</summary>
         Public Function GetSupplierRebateReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal selectedSupplierId As Integer, ByVal reportHeading As String, ByVal includeChecks As Boolean, ByVal includeEbt As Boolean) As WIC.Reporting.ReportData
             Return New SupplierRebate() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .SupplierID = selectedSupplierId, .ReportHeading = reportHeading}.GetReportData(includeChecks, includeEbt)
+        End Function
+
+        ''' <summary>
+        ''' The fund management summary of the federal fiscal year and natural account chosen (049 FundMgmtSummary): the
+        ''' federal year and the two state years it spans run from the start months of process control's current federal
+        ''' and state years, the federal one from the year before the one chosen; each state year is named by the year it ends in.
+        ''' </summary>
+        Public Function GetFundManagementSummaryReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedFederalFiscalYear As String, ByVal selectedNaturalAccount As Integer, ByVal naturalAccountName As String, ByVal reportHeading As String) As WIC.Reporting.ReportData
+            Dim control As WIC.Utilities.ProcessControl = New WIC.Utilities.SystemManager().GetProcessControlInformation()
+            Dim year As Integer = CInt(selectedFederalFiscalYear)
+            Dim fedStart As New Date(year - 1, control.FederalCurrentYearStartDate.Month, 1)
+            Dim priorStart As New Date(year - 1, control.StateCurrentYearStartDate.Month, 1)
+            Dim afterStart As Date = priorStart.AddYears(1)
+            Dim report As New FundMgmtSummary() With {.InvokedFrom = invokedFrom, .ReportHeading = reportHeading, .FedFiscalYr = selectedFederalFiscalYear, .NaturalAcctCode = selectedNaturalAccount, .NaturalAccountName = naturalAccountName}
+            report.FedFiscalStartCYM = fedStart.ToString("yyyyMM")
+            report.FedFiscalStopCYM = fedStart.AddMonths(11).ToString("yyyyMM")
+            report.StateFiscalYrPrior = priorStart.AddMonths(11).ToString("yyyy")
+            report.StateFiscalPriorStartCYM = priorStart.ToString("yyyyMM")
+            report.StateFiscalPriorStopCYM = priorStart.AddMonths(11).ToString("yyyyMM")
+            report.StateFiscalYrAfter = afterStart.AddMonths(11).ToString("yyyy")
+            report.StateFiscalAfterStartCYM = afterStart.ToString("yyyyMM")
+            report.StateFiscalAfterStopCYM = afterStart.AddMonths(11).ToString("yyyyMM")
+            Return report.GetReportData()
         End Function
 
         Private Shared Function Invoice(ByVal invoiceId As Integer, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String) As RptRebateInvoice
