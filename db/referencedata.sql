@@ -2093,6 +2093,10 @@ INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTN
 -- D3 the participants of those lists, of the Central Clinic (the food distribution reports give their redemptions by
 -- agency and clinic).
 INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER) VALUES ('W0000101', 'H0000101', '010', '011', 'Rivera', 'Ana', 'M', '1994-03-08', 'F'), ('W0000102', 'H0000102', '010', '011', 'Moss', 'Lee', NULL, '1998-09-21', 'F');
+-- Their households (a participant's save reads the member's household: Y6 resolving a potential duplicate ends one).
+INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, STATECD, ZIPCODE, COUNTYCD, LEGALMUNICIPALITYID, LOCALMUNICIPALITYID, MAILADDRESS, MAILCITY, MAILSTATE, MAILZIP, HOMELESS, MIGRANT, AUTHREPLASTNAME, AUTHREPFIRSTNAME) VALUES
+    ('H0000101', '4 Oak Road', 'ZZ', '990010000', '001', '0001', '0001', '4 Oak Road', 'Capital City', 'ZZ', '990010000', 'N', 'N', 'Rivera', 'Luis'),
+    ('H0000102', '9 Pine Lane', 'ZZ', '990020000', '001', '0001', '0001', '9 Pine Lane', 'Capital City', 'ZZ', '990020000', 'N', 'N', 'Moss', 'Lee');
 -- D1 the food instruments of those lists, issued by serial number, and their items (001 frmRedemption redeems them at
 -- the counter: milk and cereal by the package, fruits and vegetables in cents of cash value), and the UPCs and PLUs the
 -- counter takes for them (EbtAuthorizedUpc: a UPC's item, price and package; PLU 4011 is weighed and priced from the

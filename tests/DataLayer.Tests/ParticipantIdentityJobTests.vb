@@ -68,6 +68,13 @@ Public Class PotentialDuplicateParticipantsJobTests
         Assert.Equal({"20000001/20000002 Lee, Ann & Lee, Anne"}, listed.Tables(0).Rows.Cast(Of System.Data.DataRow)().Select(Function(r) r("StateWICID1") & "/" & r("StateWICID2") & " " & r("DisplayName1") & " & " & r("DisplayName2")))
         Dim otherAgency As System.Data.DataSet = agent.GetPotentialDuplicateParticipants("099", 100)
         Assert.Equal(0, otherAgency.Tables(0).Rows.Count)
+
+        ' Resolving a pair ends the one labelled a duplicate (frmComparePotentialDuplicateParticipants): a shipped one too.
+        Dim ended = agent.GetParticipant("W0000101")
+        ended.Member.AgencyId = "88"
+        ended.CompactData()
+        ended.Member.VerifyEnabled = False
+        Assert.Equal("88", agent.SaveParticipant(ended).Member.AgencyId)
     End Sub
 
 End Class
