@@ -97,4 +97,21 @@ Public Class ReferenceUtilityJobTests
         Assert.Equal(1, CInt(upcFile.DataSet.Results(0).NewUPCs))
     End Sub
 
+    <Fact>
+    Public Sub AWaitingListProfileAddedWithATickedCriterionPutsSuchApplicantsOnTheList()
+        ' As the waiting list profile window's Add (U4) fills its grid, saves a profile with pregnant women at priority 4
+        ' ticked, and the prescreening then asks whether a pregnant applicant goes on the list.
+        Dim manager As New WIC.Participant.ParticipantManager()
+        Dim references As DataSet = manager.GetPriorityWICStatusReferences(0)
+        Assert.Equal(6, CInt(references.Tables(1).Rows(0)("MaxPriority")))
+        Dim criteria As DataTable = references.Tables(0).Clone()
+        criteria.ImportRow(references.Tables(0).Select("WICSTATUS = 'P' AND Priority = 4").Single())
+        criteria.Rows(0)("Active") = True
+        Dim profile As New WIC.Participant.WaitingListEligibilityProfile With {.WLEligibilityProfileID = 0, .EffectiveDate = Today, .ExpirationDate = Today.AddYears(1), .LowestUnServedPriority = 4}
+
+        manager.UpdateWLEligibilityProfile(profile, criteria, "tester")
+
+        Assert.True(manager.VerifyWaitingListCriteria("P", Today.AddYears(-25), False, ""))
+    End Sub
+
 End Class
