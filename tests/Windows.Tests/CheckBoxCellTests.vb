@@ -43,4 +43,27 @@ Public Class CheckBoxCellTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ABooleanKeptAsTheTextTrueIsDrawnChecked()
+        ' As the food items list (U1) shows its items' Active, a Boolean read from XML into a text column ("true").
+        Using form As New DRALENIA.BPDS.Windows.Forms.Form(), grid As New DataGridView With {.Size = New Drawing.Size(200, 100), .RowHeadersVisible = False}, table As New DataTable()
+            grid.Columns.Add(New DataGridViewCheckBoxColumn With {.Name = "Active", .DataPropertyName = "IsActive", .ValueType = GetType(Boolean)})
+            table.Columns.Add("IsActive", GetType(String))
+            table.Rows.Add("true")
+            table.Rows.Add("false")
+            form.Controls.Add(grid)
+            grid.DataSource = table
+            form.Show()
+
+            Using picture As New Drawing.Bitmap(grid.Width, grid.Height)
+                grid.DrawToBitmap(picture, New Drawing.Rectangle(0, 0, grid.Width, grid.Height))
+                Dim dark = Function(row As Integer) As Integer
+                               Dim cell As Drawing.Rectangle = grid.GetCellDisplayRectangle(0, row, False)
+                               Return (From x In Enumerable.Range(cell.X + 2, cell.Width - 4), y In Enumerable.Range(cell.Y + 2, cell.Height - 4) Where picture.GetPixel(x, y).GetBrightness() < 0.3).Count()
+                           End Function
+                Assert.True(dark(0) > dark(1))
+            End Using
+        End Using
+    End Sub
+
 End Class

@@ -914,12 +914,22 @@ Public Class Form
         If column Is Nothing OrElse column.TrueValue Is Nothing OrElse TypeOf column.TrueValue Is Boolean Then Return Nothing
         Return column
     End Function
+    ''' <summary>
+    ''' A Boolean check box column bound to a Boolean kept as its text ("true", as a DataSet read from XML holds it) is
+    ''' drawn by that text, as Windows converts it (Mono drew the food items' active ones unchecked).
+    ''' </summary>
     Private Sub CheckBoxCellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
-        Dim column As DataGridViewCheckBoxColumn = TrueFalseColumn(DirectCast(sender, DataGridView), e.ColumnIndex, e.RowIndex)
-        If column Is Nothing OrElse e.Handled Then Exit Sub
+        Dim grid As DataGridView = DirectCast(sender, DataGridView), checked As Boolean
+        Dim column As DataGridViewCheckBoxColumn = TrueFalseColumn(grid, e.ColumnIndex, e.RowIndex)
+        If column IsNot Nothing Then
+            checked = (e.Value & "" = column.TrueValue & "")
+        ElseIf e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn OrElse Not TypeOf e.Value Is String OrElse Not Boolean.TryParse(CStr(e.Value), checked) Then
+            Exit Sub
+        End If
+        If e.Handled Then Exit Sub
         e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
         CheckBoxRenderer.DrawCheckBox(e.Graphics, New System.Drawing.Point(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2), _
-            If(e.Value & "" = column.TrueValue & "", System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal, System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal))
+            If(checked, System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal, System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal))
         e.Handled = True
     End Sub
     ''' <summary>
