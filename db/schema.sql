@@ -4882,14 +4882,15 @@ CREATE TABLE V_FI_TYPE_REFERENCE_BY_TYPE (
     SQLText varchar(747) NULL
 );
 
--- V_FOODCATEGORY (a view in the product; a table here): Mapping/FoodCategoryListItemMapping.vb
-CREATE TABLE V_FOODCATEGORY (
-    FOODITEMID int NULL,
-    BASEFOODCATEGORYID varchar(1) NULL,
-    DESCRIPTION varchar(93) NULL,
-    WICSTATUS varchar(1) NULL,
-    ACTIVE varchar(1) NULL
-);
+-- V_FOODCATEGORY: Mapping/FoodCategoryListItemMapping.vb (FoodInstrumentsManager.GetFoodCategoryListItems; 066
+-- frmUpdateFoodPackageItem offers those of the package's WIC status that are active). In the product a view: each
+-- food item for each WIC status whose base food category limits (BaseFoodCategoryLimits) hold its base category,
+-- described by its category and its own description (30 + 3 + 60 characters), active as the food item is.
+CREATE VIEW V_FOODCATEGORY AS
+SELECT DISTINCT f.FOODITEMID, f.BASEFOODCATEGORYID, b.DESCRIPTION || ' - ' || f.DESCRIPTION AS DESCRIPTION, l.WICSTATUS, f.ACTIVE
+FROM FOODITEM f
+JOIN BASEFOODCATEGORY b ON b.BASEFOODCATEGORYID = f.BASEFOODCATEGORYID
+JOIN BaseFoodCategoryLimits l ON l.BASEFOODCATEGORYID = f.BASEFOODCATEGORYID;
 
 -- V_FOODINSTRUMENTEBT_DISPOSITION (a view in the product; a table here): Mapping/FIDispositionEBTListItemMapping.vb
 CREATE TABLE V_FOODINSTRUMENTEBT_DISPOSITION (

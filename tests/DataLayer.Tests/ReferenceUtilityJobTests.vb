@@ -114,4 +114,18 @@ Public Class ReferenceUtilityJobTests
         Assert.True(manager.VerifyWaitingListCriteria("P", Today.AddYears(-25), False, ""))
     End Sub
 
+    <Fact>
+    Public Sub ADefaultFoodPackageAddedTakesTheNextIdAndAnItemChosenAmongItsCategorysFoods()
+        ' As the default food packages window (U1) adds a child package, then an item its item window offers the child.
+        Dim manager As New WIC.FoodInstruments.FoodInstrumentsManager()
+        Dim package As New WIC.FoodInstruments.FoodPackage With {.Description = "Child package A", .WicStatusCode = "C", .AgeCategoryId = "1"}
+        package = manager.SaveFoodPackage(package)
+        Dim cereal = manager.GetFoodCategoryListItems().Cast(Of WIC.FoodInstruments.FoodCategoryListItem)().Single(Function(f) f.WicStatus = "C" AndAlso f.FoodItemId = 102)
+        Dim item As New WIC.FoodInstruments.FoodPackageItem With {.FoodPackageId = package.FoodPackageId, .FoodItemId = cereal.FoodItemId, .BaseFoodCategoryId = cereal.BaseFoodCategoryId, .SuggestedQuantity = 36}
+
+        item = manager.SaveFoodPackageItem(item)
+
+        Assert.Equal({6, 10}, {package.FoodPackageId, item.FoodPackageItemId})
+    End Sub
+
 End Class
