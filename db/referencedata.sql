@@ -1057,9 +1057,9 @@ INSERT INTO FOODPACKAGEITEM (FOODPACKAGEITEMID, FOODPACKAGEID, BASEFOODCATEGORYI
 INSERT INTO FOODPACKAGEITEM (FOODPACKAGEITEMID, FOODPACKAGEID, BASEFOODCATEGORYID, FOODITEMID, SUGGESTEDQUANTITY, CREATEUSERID, CREATEDTTM) VALUES (7, 4, '3', 103, 9, 'setup', '2024-01-01');
 INSERT INTO FOODPACKAGEITEM (FOODPACKAGEITEMID, FOODPACKAGEID, BASEFOODCATEGORYID, FOODITEMID, SUGGESTEDQUANTITY, CREATEUSERID, CREATEDTTM) VALUES (8, 5, '1', 101, 4, 'setup', '2024-01-01');
 INSERT INTO FOODPACKAGEITEM (FOODPACKAGEITEMID, FOODPACKAGEID, BASEFOODCATEGORYID, FOODITEMID, SUGGESTEDQUANTITY, CREATEUSERID, CREATEDTTM) VALUES (9, 5, '2', 102, 36, 'setup', '2024-01-01');
--- The last package, package item and purchase size ids handed out (GetNextValue): one added in the reference utility's
--- default food packages or food item wizard (U1) takes the next.
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('FOODPACKAGE', 5), ('FOODPACKAGEITEM', 9), ('ItemPurchaseSize', 3);
+-- The last package, package item, purchase size, food item and distribution item ids handed out (GetNextValue): one added in the reference utility's
+-- default food packages, food item wizard or food distribution items (U1) takes the next.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('FOODPACKAGE', 5), ('FOODPACKAGEITEM', 9), ('ItemPurchaseSize', 3), ('FOODITEM', 103), ('FOODDISTRIBUTIONITEM', 205);
 
 -- FOODINSTRUMENTTYPE, FOODINSTRUMENTTYPEWICSTATUS, FOODINSTRUMENTTYPEITEM (and the V_ table of their join): the
 -- check types (numeric codes: the lists order them as numbers), who gets them and what they hold.

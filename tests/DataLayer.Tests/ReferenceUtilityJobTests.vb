@@ -128,4 +128,15 @@ Public Class ReferenceUtilityJobTests
         Assert.Equal({6, 10}, {package.FoodPackageId, item.FoodPackageItemId})
     End Sub
 
+    <Fact>
+    Public Sub AFoodDistributionItemAddedTakesTheNextIdAfterTheShippedOnes()
+        ' As the food distribution items window's Add (U1) saves one under a new EBT subcategory: the item and its vendors'
+        ' price list rows are saved together.
+        Dim item As New WIC.FoodInstruments.FoodDistributionItem With {.BaseFoodCategoryId = "1", .Description = "Milk, quart", .IsActive = True, .FoodCategoryCd = "01", .FoodSubcategoryCd = "001", .EBTCatSubCatUnitConversion = 1D}
+
+        item = New WIC.Vendor.VendorManager().SaveFoodDistributionItem(item)
+
+        Assert.Equal(206, CInt(item.DistributionItemId))
+    End Sub
+
 End Class
