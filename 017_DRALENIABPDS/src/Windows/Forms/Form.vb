@@ -884,6 +884,7 @@ Public Class Form
         ElseIf TypeOf ctl Is ComboBox Then
             Dim c As ComboBox = DirectCast(ctl, ComboBox)
             AddHandler c.SelectedIndexChanged, AddressOf UpdateFile
+            AddHandler c.DataSourceChanged, AddressOf ComboBoxDataSourceChanged
         ElseIf TypeOf ctl Is TextBox Then
             Dim c As TextBox = DirectCast(ctl, TextBox)
             AddHandler c.KeyPress, AddressOf UpdateFile
@@ -931,6 +932,20 @@ Public Class Form
         CheckBoxRenderer.DrawCheckBox(e.Graphics, New System.Drawing.Point(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2), _
             If(checked, System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal, System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal))
         e.Handled = True
+    End Sub
+    ''' <summary>
+    ''' A combo box bound to a list selects the list's current position again when the list is reset (a DataTable's
+    ''' AcceptChanges), as Windows does (Mono's combo box was left with no item: the base food category limits' criteria
+    ''' were blank after a save and Add Row failed).
+    ''' </summary>
+    Private Sub ComboBoxDataSourceChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Dim box As ComboBox = DirectCast(sender, ComboBox)
+        If box.DataSource Is Nothing OrElse box.BindingContext Is Nothing Then Exit Sub
+        Dim manager As CurrencyManager = TryCast(box.BindingContext(box.DataSource), CurrencyManager)
+        If manager Is Nothing Then Exit Sub
+        AddHandler manager.ListChanged, Sub(list As Object, change As System.ComponentModel.ListChangedEventArgs)
+                                            If change.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso box.DataSource IsNot Nothing AndAlso box.SelectedIndex = -1 AndAlso manager.Position >= 0 AndAlso manager.Position < box.Items.Count Then box.SelectedIndex = manager.Position
+                                        End Sub
     End Sub
     ''' <summary>
     ''' A number typed into a NumericUpDown is taken on leaving it, as Windows does (Mono's NumericUpDown kept its old
