@@ -139,4 +139,14 @@ Public Class ReferenceUtilityJobTests
         Assert.Equal(206, CInt(item.DistributionItemId))
     End Sub
 
+    <Fact>
+    Public Sub TheBaseFoodCategoryLimitsOfferTheDistributionsTheirLimitsHold()
+        ' As the base food category limits window (U1) fills its Distribution list and shows each limit's distribution.
+        Dim limits As WIC.FoodInstruments.dsBASEFOODCATEGORYLIMITS = New WIC.FoodInstruments.FoodInstrumentsManager().GetBaseFoodCategoryLimits("")
+        Dim offered = limits.Distributions.Rows.Cast(Of DataRow)().Select(Function(row) CStr(row("ID"))).ToList()
+
+        Assert.Equal({"F", "A", "E"}, offered)
+        Assert.All(limits.BASEFOODCATEGORYLIMITS.Rows.Cast(Of DataRow)(), Sub(row) Assert.Contains(CStr(row("Distribution")), offered))
+    End Sub
+
 End Class
