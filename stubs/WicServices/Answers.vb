@@ -35,8 +35,9 @@ Namespace Global.WicServicesStandIn
 
         ''' <summary>The operations whose callers use the text as it is (the URL of an online page the vendor windows open, the
         ''' next number of an EBT batch file that the EBT management window shows, the next id of a nutrition-assessment
-        ''' question, answer, name or text that the interview package reads as a number).</summary>
-        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue"}
+        ''' question, answer, name or text that the interview package reads as a number, the largest request the image and
+        ''' document windows size their files by, the id of a logo saved that the images and logos window keeps).</summary>
+        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo"}
 
         ''' <summary>The operation the calling thread answers ("Service.Operation").</summary>
         <ThreadStatic> Public Current As String

@@ -5,7 +5,9 @@
 ' what the agent's offline branch answers: not flagged offline in the database (SystemManager.ClinicIsOffline); the
 ' grantees (GetGrantee, which the report dialogs read as a dsGrantee's XML) are SystemManager's GetGrantee(dsGrantee);
 ' the update manifest (GetUpdateManifest, whose versions WicApploader compares with its program's before an online start)
-' lists the programs deployed with the server (the program folder it was started from) and their assembly versions.
+' lists the programs deployed with the server (the program folder it was started from) and their assembly versions; the
+' largest request it takes (GetMaxRequestLength, which 064's image and document windows size their files by) is the
+' ASP.NET default the agent's offline branch reads too, in bytes, as plain text (this server sets no limit of its own).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -21,6 +23,10 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function GetGrantee() As String
             Return New WIC.Utilities.SystemManager().GetGrantee(New WIC.Utilities.dsGrantee()).GetXml()
+        End Function
+
+        Public Function GetMaxRequestLength() As String
+            Return (CLng(New System.Web.Configuration.HttpRuntimeSection().MaxRequestLength) * 1024L).ToString()
         End Function
 
         Public Function GetUpdateManifest() As String
