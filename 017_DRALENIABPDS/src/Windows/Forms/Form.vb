@@ -916,16 +916,20 @@ Public Class Form
         Return column
     End Function
     ''' <summary>
-    ''' A Boolean check box column bound to a Boolean kept as its text ("true", as a DataSet read from XML holds it) is
-    ''' drawn by that text, as Windows converts it (Mono drew the food items' active ones unchecked).
+    ''' A Boolean check box column bound to a Boolean kept as its text ("true", as a DataSet read from XML holds it) or as
+    ''' a number (a byte 1) is drawn by that value, as Windows converts it (Mono drew the food items' and the images and
+    ''' logos' active ones unchecked).
     ''' </summary>
     Private Sub CheckBoxCellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
         Dim grid As DataGridView = DirectCast(sender, DataGridView), checked As Boolean
         Dim column As DataGridViewCheckBoxColumn = TrueFalseColumn(grid, e.ColumnIndex, e.RowIndex)
         If column IsNot Nothing Then
             checked = (e.Value & "" = column.TrueValue & "")
-        ElseIf e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn OrElse Not TypeOf e.Value Is String OrElse Not Boolean.TryParse(CStr(e.Value), checked) Then
+        ElseIf e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn OrElse
+               Not If(TypeOf e.Value Is String, Boolean.TryParse(CStr(e.Value), checked), TypeOf e.Value Is Byte OrElse TypeOf e.Value Is Short OrElse TypeOf e.Value Is Integer OrElse TypeOf e.Value Is Long) Then
             Exit Sub
+        ElseIf Not TypeOf e.Value Is String Then
+            checked = Convert.ToBoolean(e.Value)
         End If
         If e.Handled Then Exit Sub
         e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
