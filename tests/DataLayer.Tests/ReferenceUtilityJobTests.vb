@@ -97,4 +97,56 @@ Public Class ReferenceUtilityJobTests
         Assert.Equal(1, CInt(upcFile.DataSet.Results(0).NewUPCs))
     End Sub
 
+    <Fact>
+    Public Sub AWaitingListProfileAddedWithATickedCriterionPutsSuchApplicantsOnTheList()
+        ' As the waiting list profile window's Add (U4) fills its grid, saves a profile with pregnant women at priority 4
+        ' ticked, and the prescreening then asks whether a pregnant applicant goes on the list.
+        Dim manager As New WIC.Participant.ParticipantManager()
+        Dim references As DataSet = manager.GetPriorityWICStatusReferences(0)
+        Assert.Equal(6, CInt(references.Tables(1).Rows(0)("MaxPriority")))
+        Dim criteria As DataTable = references.Tables(0).Clone()
+        criteria.ImportRow(references.Tables(0).Select("WICSTATUS = 'P' AND Priority = 4").Single())
+        criteria.Rows(0)("Active") = True
+        Dim profile As New WIC.Participant.WaitingListEligibilityProfile With {.WLEligibilityProfileID = 0, .EffectiveDate = Today, .ExpirationDate = Today.AddYears(1), .LowestUnServedPriority = 4}
+
+        manager.UpdateWLEligibilityProfile(profile, criteria, "tester")
+
+        Assert.True(manager.VerifyWaitingListCriteria("P", Today.AddYears(-25), False, ""))
+    End Sub
+
+    <Fact>
+    Public Sub ADefaultFoodPackageAddedTakesTheNextIdAndAnItemChosenAmongItsCategorysFoods()
+        ' As the default food packages window (U1) adds a child package, then an item its item window offers the child.
+        Dim manager As New WIC.FoodInstruments.FoodInstrumentsManager()
+        Dim package As New WIC.FoodInstruments.FoodPackage With {.Description = "Child package A", .WicStatusCode = "C", .AgeCategoryId = "1"}
+        package = manager.SaveFoodPackage(package)
+        Dim cereal = manager.GetFoodCategoryListItems().Cast(Of WIC.FoodInstruments.FoodCategoryListItem)().Single(Function(f) f.WicStatus = "C" AndAlso f.FoodItemId = 102)
+        Dim item As New WIC.FoodInstruments.FoodPackageItem With {.FoodPackageId = package.FoodPackageId, .FoodItemId = cereal.FoodItemId, .BaseFoodCategoryId = cereal.BaseFoodCategoryId, .SuggestedQuantity = 36}
+
+        item = manager.SaveFoodPackageItem(item)
+
+        Assert.Equal({6, 10}, {package.FoodPackageId, item.FoodPackageItemId})
+    End Sub
+
+    <Fact>
+    Public Sub AFoodDistributionItemAddedTakesTheNextIdAfterTheShippedOnes()
+        ' As the food distribution items window's Add (U1) saves one under a new EBT subcategory: the item and its vendors'
+        ' price list rows are saved together.
+        Dim item As New WIC.FoodInstruments.FoodDistributionItem With {.BaseFoodCategoryId = "1", .Description = "Milk, quart", .IsActive = True, .FoodCategoryCd = "01", .FoodSubcategoryCd = "001", .EBTCatSubCatUnitConversion = 1D}
+
+        item = New WIC.Vendor.VendorManager().SaveFoodDistributionItem(item)
+
+        Assert.Equal(206, CInt(item.DistributionItemId))
+    End Sub
+
+    <Fact>
+    Public Sub TheBaseFoodCategoryLimitsOfferTheDistributionsTheirLimitsHold()
+        ' As the base food category limits window (U1) fills its Distribution list and shows each limit's distribution.
+        Dim limits As WIC.FoodInstruments.dsBASEFOODCATEGORYLIMITS = New WIC.FoodInstruments.FoodInstrumentsManager().GetBaseFoodCategoryLimits("")
+        Dim offered = limits.Distributions.Rows.Cast(Of DataRow)().Select(Function(row) CStr(row("ID"))).ToList()
+
+        Assert.Equal({"F", "A", "E"}, offered)
+        Assert.All(limits.BASEFOODCATEGORYLIMITS.Rows.Cast(Of DataRow)(), Sub(row) Assert.Contains(CStr(row("Distribution")), offered))
+    End Sub
+
 End Class

@@ -886,6 +886,7 @@ Public Class Form
         ElseIf TypeOf ctl Is ComboBox Then
             Dim c As ComboBox = DirectCast(ctl, ComboBox)
             AddHandler c.SelectedIndexChanged, AddressOf UpdateFile
+            AddHandler c.DataSourceChanged, AddressOf ComboBoxDataSourceChanged
         ElseIf TypeOf ctl Is TextBox Then
             Dim c As TextBox = DirectCast(ctl, TextBox)
             AddHandler c.KeyPress, AddressOf UpdateFile
@@ -916,13 +917,41 @@ Public Class Form
         If column Is Nothing OrElse column.TrueValue Is Nothing OrElse TypeOf column.TrueValue Is Boolean Then Return Nothing
         Return column
     End Function
+    ''' <summary>
+    ''' A Boolean check box column bound to a Boolean kept as its text ("true", as a DataSet read from XML holds it) or as
+    ''' a number (a byte 1) is drawn by that value, as Windows converts it (Mono drew the food items' and the images and
+    ''' logos' active ones unchecked).
+    ''' </summary>
     Private Sub CheckBoxCellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
-        Dim column As DataGridViewCheckBoxColumn = TrueFalseColumn(DirectCast(sender, DataGridView), e.ColumnIndex, e.RowIndex)
-        If column Is Nothing OrElse e.Handled Then Exit Sub
+        Dim grid As DataGridView = DirectCast(sender, DataGridView), checked As Boolean
+        Dim column As DataGridViewCheckBoxColumn = TrueFalseColumn(grid, e.ColumnIndex, e.RowIndex)
+        If column IsNot Nothing Then
+            checked = (e.Value & "" = column.TrueValue & "")
+        ElseIf e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn OrElse
+               Not If(TypeOf e.Value Is String, Boolean.TryParse(CStr(e.Value), checked), TypeOf e.Value Is Byte OrElse TypeOf e.Value Is Short OrElse TypeOf e.Value Is Integer OrElse TypeOf e.Value Is Long) Then
+            Exit Sub
+        ElseIf Not TypeOf e.Value Is String Then
+            checked = Convert.ToBoolean(e.Value)
+        End If
+        If e.Handled Then Exit Sub
         e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
         CheckBoxRenderer.DrawCheckBox(e.Graphics, New System.Drawing.Point(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2), _
-            If(e.Value & "" = column.TrueValue & "", System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal, System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal))
+            If(checked, System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal, System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal))
         e.Handled = True
+    End Sub
+    ''' <summary>
+    ''' A combo box bound to a list selects the list's current position again when the list is reset (a DataTable's
+    ''' AcceptChanges), as Windows does (Mono's combo box was left with no item: the base food category limits' criteria
+    ''' were blank after a save and Add Row failed).
+    ''' </summary>
+    Private Sub ComboBoxDataSourceChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Dim box As ComboBox = DirectCast(sender, ComboBox)
+        If box.DataSource Is Nothing OrElse box.BindingContext Is Nothing Then Exit Sub
+        Dim manager As CurrencyManager = TryCast(box.BindingContext(box.DataSource), CurrencyManager)
+        If manager Is Nothing Then Exit Sub
+        AddHandler manager.ListChanged, Sub(list As Object, change As System.ComponentModel.ListChangedEventArgs)
+                                            If change.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso box.DataSource IsNot Nothing AndAlso box.SelectedIndex = -1 AndAlso manager.Position >= 0 AndAlso manager.Position < box.Items.Count Then box.SelectedIndex = manager.Position
+                                        End Sub
     End Sub
     ''' <summary>
     ''' A number typed into a NumericUpDown is taken on leaving it, as Windows does (Mono's NumericUpDown kept its old
