@@ -275,6 +275,12 @@ Public Class SignatureDeviceController
                 mDevice.SetTabletState(0)
             End If
             mIsOpen = False
+            ' From the pad's timer thread (a ButtonPressed handler) the window is closed on its own thread: closed from
+            ' another thread, Mono disposes the form and leaves its window on the screen.
+            If Not mfrmLCDWindow Is Nothing AndAlso mfrmLCDWindow.InvokeRequired Then
+                mfrmLCDWindow.Invoke(New MethodInvoker(AddressOf CloseDevice))
+                Return
+            End If
 
             If mShowLCDWindow = True Then
                 If Not mfrmLCDWindow Is Nothing Then

@@ -24,4 +24,18 @@ Public Class SignaturePadTests
         pad.CloseDevice()
     End Sub
 
+    ''' <summary>F2/F5 (009 frmCaptureSignature): the pad's window goes when the pad is closed from its timer thread (the OK handler), not only from the window's.</summary>
+    <Fact>
+    Public Sub ThePadsWindowGoesWhenThePadIsClosedFromItsTimerThread()
+        Dim pad As New WIC.Windows.Common.SignatureDeviceController()
+        pad.ShowLCDWindow = True
+        pad.OpenDevice()
+        Dim face As System.Windows.Forms.Form = pad.Device.FindForm()
+        Dim closing = Threading.Tasks.Task.Run(Sub() pad.CloseDevice())
+        While Not closing.IsCompleted
+            System.Windows.Forms.Application.DoEvents()
+        End While
+        Assert.False(face.Visible)
+    End Sub
+
 End Class
