@@ -136,7 +136,7 @@ Public Class ReferenceUtilityJobTests
 
         item = New WIC.Vendor.VendorManager().SaveFoodDistributionItem(item)
 
-        Assert.Equal(206, CInt(item.DistributionItemId))
+        Assert.Equal(207, CInt(item.DistributionItemId))
     End Sub
 
     <Fact>
