@@ -870,6 +870,10 @@ Namespace Infragistics.Win.UltraWinSchedule
         End Sub
 
         Private Sub mPopup_Closed(ByVal sender As Object, ByVal e As ToolStripDropDownClosedEventArgs) Handles mPopup.Closed
+            ' Shown, the drop-down takes every key of the application; under Mono its Close() (a day picked) does not
+            ' give them back, as Escape or a click outside do, so no key reached the form: they are given back here.
+            Dim keyboardActive = GetType(ToolStrip).GetProperty("KeyboardActive", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If keyboardActive IsNot Nothing Then keyboardActive.SetValue(mPopup, False)
             OnCloseUp(EventArgs.Empty)
             Focus()
         End Sub
