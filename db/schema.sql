@@ -7549,30 +7549,20 @@ CREATE TABLE V_REFERRALS (
     QUANTITY int NULL
 );
 
--- V_REFERRAL_CONTACT_LISTITEMS (a view in the product; a table here): Mapping/Mappings.2.vb
-CREATE TABLE V_REFERRAL_CONTACT_LISTITEMS (
-    StateWicId varchar(8) NULL,
-    ReferralDate datetime NULL,
-    ProgramId int NOT NULL,
-    CertStartDate datetime NOT NULL,
-    ProgramName varchar(80) NULL,
-    OrganizationId int NULL,
-    OrganizationName varchar(80) NULL,
-    Address1 varchar(50) NULL,
-    Address2 varchar(50) NULL,
-    City varchar(30) NULL,
-    StateCd varchar(2) NULL,
-    StateLocal varchar(2) NULL,
-    ZipCode varchar(9) NULL,
-    Telephone1 varchar(10) NULL,
-    Telephone2 varchar(10) NULL,
-    EmailAddress varchar(100) NULL,
-    CreateDtTm datetime NOT NULL,
-    CreateUserId varchar(20) NULL,
-    ModifyDtTm datetime NOT NULL,
-    ModifyUserId varchar(20) NULL,
-    PRIMARY KEY (ProgramId, CertStartDate, CreateDtTm, ModifyDtTm)
-);
+-- V_REFERRAL_CONTACT_LISTITEMS: Mapping/Mappings.2.vb (the participant's referrals the certification review counts). In
+-- the product a view: each program a referral contact names (REFERRALCONTACTITEM) with its contact's dates and the
+-- program and organization of V_REFERRAL_ITEMS at the item's level.
+CREATE VIEW V_REFERRAL_CONTACT_LISTITEMS AS
+SELECT c.STATEWICID AS StateWicId, c.REFERRALDATE AS ReferralDate, i.PROGRAMID AS ProgramId, c.CERTSTARTDATE AS CertStartDate,
+       r.ProgramName AS ProgramName, i.ORGANIZATIONID AS OrganizationId, r.OrganizationName AS OrganizationName,
+       r.OrganizationAddress1 AS Address1, r.OrganizationAddress2 AS Address2, r.City AS City, r.StateCd AS StateCd,
+       i.STATELOCAL AS StateLocal, r.ZipCode AS ZipCode, r.Telephone1 AS Telephone1, r.Telephone2 AS Telephone2,
+       r.EmailAddress AS EmailAddress, i.CREATEDTTM AS CreateDtTm, i.CREATEUSERID AS CreateUserId, i.MODIFYDTTM AS ModifyDtTm,
+       i.MODIFYUSERID AS ModifyUserId
+FROM REFERRALCONTACTITEM i
+JOIN REFERRALCONTACT c ON c.STATEWICID = i.STATEWICID AND c.REFERRALDATE = i.REFERRALDATE
+LEFT JOIN V_REFERRAL_ITEMS r ON r.ProgramLevel = i.STATELOCAL AND r.OrganizationId = i.ORGANIZATIONID
+     AND (CASE i.STATELOCAL WHEN 'S' THEN r.StateProgramId WHEN 'A' THEN r.AgencyProgramId ELSE r.ClinicProgramId END) = i.PROGRAMID;
 
 -- V_REFERRAL_ITEMS: Mapping/Mappings.2.vb (ParticipantManager.GetReferralItems: WicSystemAdmin's program tree, the
 -- participant's referrals). In the product a view: each referral program that Programs saves (ParticipantManager
