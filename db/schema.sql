@@ -7549,21 +7549,6 @@ CREATE TABLE V_REFERRALS (
     QUANTITY int NULL
 );
 
--- V_REFERRAL_CONTACT_LISTITEMS: Mapping/Mappings.2.vb (the participant's referrals the certification review counts). In
--- the product a view: each program a referral contact names (REFERRALCONTACTITEM) with its contact's dates and the
--- program and organization of V_REFERRAL_ITEMS at the item's level.
-CREATE VIEW V_REFERRAL_CONTACT_LISTITEMS AS
-SELECT c.STATEWICID AS StateWicId, c.REFERRALDATE AS ReferralDate, i.PROGRAMID AS ProgramId, c.CERTSTARTDATE AS CertStartDate,
-       r.ProgramName AS ProgramName, i.ORGANIZATIONID AS OrganizationId, r.OrganizationName AS OrganizationName,
-       r.OrganizationAddress1 AS Address1, r.OrganizationAddress2 AS Address2, r.City AS City, r.StateCd AS StateCd,
-       i.STATELOCAL AS StateLocal, r.ZipCode AS ZipCode, r.Telephone1 AS Telephone1, r.Telephone2 AS Telephone2,
-       r.EmailAddress AS EmailAddress, i.CREATEDTTM AS CreateDtTm, i.CREATEUSERID AS CreateUserId, i.MODIFYDTTM AS ModifyDtTm,
-       i.MODIFYUSERID AS ModifyUserId
-FROM REFERRALCONTACTITEM i
-JOIN REFERRALCONTACT c ON c.STATEWICID = i.STATEWICID AND c.REFERRALDATE = i.REFERRALDATE
-LEFT JOIN V_REFERRAL_ITEMS r ON r.ProgramLevel = i.STATELOCAL AND r.OrganizationId = i.ORGANIZATIONID
-     AND (CASE i.STATELOCAL WHEN 'S' THEN r.StateProgramId WHEN 'A' THEN r.AgencyProgramId ELSE r.ClinicProgramId END) = i.PROGRAMID;
-
 -- V_REFERRAL_ITEMS: Mapping/Mappings.2.vb (ParticipantManager.GetReferralItems: WicSystemAdmin's program tree, the
 -- participant's referrals). In the product a view: each referral program that Programs saves (ParticipantManager
 -- SaveProgram), state, agency or clinic level, with its location and each organization it is offered by. A clinic
@@ -7593,6 +7578,21 @@ LEFT JOIN AGENCYPROGRAM a ON a.AGENCYPROGRAMID = p.AGENCYPROGRAMID
 LEFT JOIN CLINICPROGRAMLOCATION l ON l.CLINICPROGRAMID = p.CLINICPROGRAMID
 LEFT JOIN CLINICPROGRAMORGANIZATION po ON po.CLINICPROGRAMID = p.CLINICPROGRAMID
 LEFT JOIN ORGANIZATION o ON o.ORGANIZATIONID = po.ORGANIZATIONID;
+
+-- V_REFERRAL_CONTACT_LISTITEMS: Mapping/Mappings.2.vb (the referrals of a participant that the certification review
+-- counts). In the product a view: each program a referral contact names (REFERRALCONTACTITEM) with the dates of its
+-- contact and the program and organization of V_REFERRAL_ITEMS at the level of the item.
+CREATE VIEW V_REFERRAL_CONTACT_LISTITEMS AS
+SELECT c.STATEWICID AS StateWicId, c.REFERRALDATE AS ReferralDate, i.PROGRAMID AS ProgramId, c.CERTSTARTDATE AS CertStartDate,
+       r.ProgramName AS ProgramName, i.ORGANIZATIONID AS OrganizationId, r.OrganizationName AS OrganizationName,
+       r.OrganizationAddress1 AS Address1, r.OrganizationAddress2 AS Address2, r.City AS City, r.StateCd AS StateCd,
+       i.STATELOCAL AS StateLocal, r.ZipCode AS ZipCode, r.Telephone1 AS Telephone1, r.Telephone2 AS Telephone2,
+       r.EmailAddress AS EmailAddress, i.CREATEDTTM AS CreateDtTm, i.CREATEUSERID AS CreateUserId, i.MODIFYDTTM AS ModifyDtTm,
+       i.MODIFYUSERID AS ModifyUserId
+FROM REFERRALCONTACTITEM i
+JOIN REFERRALCONTACT c ON c.STATEWICID = i.STATEWICID AND c.REFERRALDATE = i.REFERRALDATE
+LEFT JOIN V_REFERRAL_ITEMS r ON r.ProgramLevel = i.STATELOCAL AND r.OrganizationId = i.ORGANIZATIONID
+     AND (CASE i.STATELOCAL WHEN 'S' THEN r.StateProgramId WHEN 'A' THEN r.AgencyProgramId ELSE r.ClinicProgramId END) = i.PROGRAMID;
 
 -- V_REFRRAL (a view in the product; a table here): Mapping/Mappings.2.vb
 CREATE TABLE V_REFRRAL (
