@@ -20,7 +20,7 @@ Namespace WIC.Common
             RemoteClinic = Clinic
             LOCALCACHE = Clinic
             None = Clinic
-            LocalAgency = CAS
+            LocalAgency = Clinic
             ScreeningOffice = State
             Normal = Clinic
             ClinicOnly = Clinic
