@@ -75,8 +75,8 @@ Namespace WIC.Windows.Calendar
             ' Remove the difference between the system time and standard time
             ' because the business date in the schedule listitems table is just the date, time is set to 00:00:00
             Dim dateComparisionStartTime = New Date(dateCurrentActiveDate.Year, dateCurrentActiveDate.Month, dateCurrentActiveDate.Day, 0, 0, 0)
-            ' The query window starts at 22:00 on the previous day rather than at midnight; only
-            ' the upper bound is trimmed again by the filter below.
+            ' The query window starts at 22:00 on the previous day rather than at midnight; the filter
+            ' below trims both bounds again.
             dateComparisionStartTime = dateComparisionStartTime.AddHours(-2) ' when system time is different from standard time
             dateEndTime = New Date(dateCurrentActiveDate.Year, dateCurrentActiveDate.Month, dateCurrentActiveDate.Day, 23, 59, 59)
 
@@ -87,7 +87,8 @@ Namespace WIC.Windows.Calendar
             If dateEndTime <> Date.MinValue Then
                 ' Filter  record objects for end Date
                 mEndTimeFilters = New BPDS.DataAccess.Filters
-                ' Keeps only items dated at or before 23:59:59 of the active day.
+                ' Keeps only items dated from 22:00 of the previous day to 23:59:59 of the active day.
+                mEndTimeFilters.Add(New BPDS.DataAccess.Filter("Date", BPDS.DataAccess.OperatorType.GreaterThanOrEqual, dateComparisionStartTime))
                 mEndTimeFilters.Add(New BPDS.DataAccess.Filter("Date", BPDS.DataAccess.OperatorType.LessThanOrEqual, dateEndTime))
                 mAppointmentInfo.ScheduleListItems = CType(mAppointmentInfo.ScheduleListItems.Search(mEndTimeFilters), ScheduleListItems)
             End If
