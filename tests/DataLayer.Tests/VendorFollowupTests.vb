@@ -23,8 +23,8 @@ Public Class VendorFollowupTests
         helper.ExecuteNonQuery("INSERT INTO ACTIONDATES (EVENTFOLLOWUPID, DAYS) VALUES (51, 30)")
         Dim given As New Date(2020, 3, 2)
 
-        Dim call30 = Instance.VendorServicesAgent().SaveFollowupActivity(NewActivity(FollowupActivitiesTypeEnum.TelephoneCall, given))
-        Dim noRow = Instance.VendorServicesAgent().SaveFollowupActivity(NewActivity(FollowupActivitiesTypeEnum.LetterSent, given))
+        Dim call30 = New VendorServicesAgent().SaveFollowupActivity(NewActivity(FollowupActivitiesTypeEnum.TelephoneCall, given))
+        Dim noRow = New VendorServicesAgent().SaveFollowupActivity(NewActivity(FollowupActivitiesTypeEnum.LetterSent, given))
 
         Assert.Equal(Date.Today.AddDays(30), call30.ActionDate)
         Assert.Equal(Date.Today.AddDays(30), CDate(helper.ExecuteScalar("SELECT ACTIONDATE FROM FOLLOWUPACTIVITY WHERE FOLLOWUPACTIVITYID = " & call30.FollowUpActivityId)))

@@ -26,8 +26,8 @@ Public Class VendorListJobTests
         changes.Contacts.AddContactsRow(-1, "VENDOR", "000202", "Owner", "", 100, "", "", Date.Today, #1/1/1900#, "Y", "-1", "", "Ann", "", "Baker", "", "5550001111", "", "", "", "111223333", #1/1/1900#, "", "", "1", "0")
         Call New SystemManager().SaveAddressesAndContacts(changes)
 
-        Dim byZip = Instance.VendorServicesAgent().SearchForVendorListItems("", "", "", "", "3", "12345", "", "", "", "", "", "", "", "", "", "")
-        Dim byOwner = Instance.VendorServicesAgent().SearchForVendorListItems("", "", "Baker", "", "", "", "", "", "", "", "", "", "", "", "", "")
+        Dim byZip = New VendorServicesAgent().SearchForVendorListItems("", "", "", "", "3", "12345", "", "", "", "", "", "", "", "", "", "")
+        Dim byOwner = New VendorServicesAgent().SearchForVendorListItems("", "", "Baker", "", "", "", "", "", "", "", "", "", "", "", "", "")
 
         Assert.Equal("000201", Assert.Single(byZip).VendorId)
         Assert.Equal("Springfield", byZip(0).PhysicalCityName)
