@@ -10827,6 +10827,25 @@ CREATE TABLE EBTMARVARIABLE (
     PRIMARY KEY (EBTMARVARIABLEID)
 );
 
+-- EBTMAR: the UPC MARs of each peer group, by the date each takes effect (059 EBTMAR.CalculateMARs/SaveNewMARs writes
+-- them, a change above the tolerance dated 1/1/2099 until EBTMARApproval approves or denies it; 040 frmMAROverride).
+CREATE TABLE EBTMAR (
+    PEERGROUP int NOT NULL,
+    UPCCD varchar(20) NOT NULL,
+    CAT varchar(2) NULL,
+    SUBCAT varchar(3) NULL,
+    ACTIVEDATE datetime NOT NULL,
+    MARUPC decimal(18,2) NULL,
+    MARCATSUBCAT decimal(18,2) NULL,
+    CALCULATEDATE datetime NULL,
+    MARCALCMETHOD varchar(255) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (PEERGROUP, UPCCD, ACTIVEDATE)
+);
+
 -- EBTFOODCATSUBCATEGORY: the EBT food categories and subcategories (050 EbtCategories.LoadCatSubcats/SaveCatSubcats,
 -- NationalUPCFile.SaveCatSubcatData, 059 EbtManager); codes are the key, the descriptions and unit are the
 -- processor's, Active 'N' takes a pair out of use (NULL reads as 'Y').

@@ -1,6 +1,6 @@
 ' SqlServerStandIn: a plain stand-in of the SQL Server database server for this project's runs and tests.
 ' Engine: runs a T-SQL batch statement by statement on one SQLite connection. It keeps the batch's variables
-' (DECLARE, SET, SELECT @v = ...), runs IF/ELSE and BEGIN...END, raises RAISERROR's message, calls procedures from db/procedures/<name>.sql
+' (DECLARE, SET, SELECT @v = ...), runs IF/ELSE, WHILE and BEGIN...END, reads a cursor (DECLARE c CURSOR FOR, OPEN, FETCH ... INTO, @@FETCH_STATUS), raises RAISERROR's message, calls procedures from db/procedures/<name>.sql
 ' (EXEC), keeps the transaction (BEGIN TRAN, COMMIT, ROLLBACK), runs ALTER INDEX ... REBUILD as REINDEX and hands
 ' every other statement, rewritten, to SQLite, writing rows and counts as TDS tokens. #temp tables are SQLite TEMP
 ' tables of the session's connection, dropped when a pooled connection is reset; a table variable (DECLARE @t TABLE)
@@ -38,6 +38,16 @@ Friend Class Engine
     ''' <summary>Where the answer's tokens go; Nothing while a database is made from schema.sql.</summary>
     Public Out As TdsWriter
     Private mTranCount As Integer
+    ''' <summary>The batch's cursors by name: the query DECLARE ... CURSOR FOR gave, and the rows OPEN read that FETCH has not.</summary>
+    Private ReadOnly cursorQueries As New Dictionary(Of String, List(Of Tok))(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly cursorRows As New Dictionary(Of String, Queue(Of Object()))(StringComparer.OrdinalIgnoreCase)
+    ''' <summary>@@FETCH_STATUS: 0 when the last FETCH gave a row, -1 when none was left.</summary>
+    Private mFetchStatus As Integer
+    Public ReadOnly Property FetchStatus As Integer Implements IRewriteContext.FetchStatus
+        Get
+            Return mFetchStatus
+        End Get
+    End Property
     ''' <summary>
     ''' A transaction begun whose SQLite transaction waits for its first statement: as on SQL Server, BEGIN TRAN alone
     ''' locks nothing (059's VendorManager begins one and saves the violation classification on another connection).
@@ -169,6 +179,13 @@ Friend Class Engine
             End If
             Return j
         End If
+        If kw = "WHILE" Then
+            ' WHILE condition statement-or-block: the next unit runs while the condition holds, then is stepped over
+            While run AndAlso Not sc.Returned AndAlso EvalCondition(TSql.Rest(s), sc)
+                RunUnit(stmts, i + 1, sc, True)
+            End While
+            Return If(i + 1 < stmts.Count, RunUnit(stmts, i + 1, sc, False), i + 1)
+        End If
         If run AndAlso Not sc.Returned Then RunStatement(s, sc)
         Return i + 1
     End Function
@@ -182,7 +199,12 @@ Friend Class Engine
             Case "ROLLBACK" : RollbackTran(TSql.Rest(s).Where(Function(t) t.IsName AndAlso Not t.Isw("TRAN", "TRANSACTION", "WORK")).Select(Function(t) t.Name).FirstOrDefault())
             Case "SAVE" : Savepoint(TSql.Rest(s, 2).Where(Function(t) t.IsName).Select(Function(t) t.Name).FirstOrDefault())
             Case "END", "ELSE", "PRINT", "GO", "" 
-            Case "DECLARE" : DeclareVars(TSql.Rest(s), sc)
+            Case "DECLARE"
+                If TSql.FirstWord(s, 2) = "CURSOR" Then
+                    cursorQueries(TSql.FirstWord(s, 1)) = s.SkipWhile(Function(t) Not t.Isw("FOR")).Skip(1).ToList()
+                Else
+                    DeclareVars(TSql.Rest(s), sc)
+                End If
             Case "SET" : SetStatement(TSql.Rest(s), sc)
             Case "USE" : UseDatabase(TSql.Rest(s).First(Function(t) t.IsName).Name)
             Case "EXEC", "EXECUTE" : ExecStatement(TSql.Rest(s), sc)
@@ -195,8 +217,23 @@ Friend Class Engine
                 ' numbers a message given in the statement).
                 Dim args = TSql.Rest(s).Where(Function(t) t.Kind = TK.Str OrElse t.Kind = TK.Num).ToList()
                 Throw New SqlError(50000, CStr(Scalar(New List(Of Tok) From {args(0)}, sc)), CByte(args(1).Text))
-            Case "WHILE"
-                Throw New SqlError(40000, "The SQL Server stand-in does not run WHILE loops.")
+            Case "OPEN"
+                Dim cols As List(Of ColInfo) = Nothing
+                cursorRows(TSql.FirstWord(s, 1)) = New Queue(Of Object())(Fetch(cursorQueries(TSql.FirstWord(s, 1)), sc, cols, 0))
+            Case "FETCH"
+                ' FETCH [NEXT] FROM c INTO @a, @b ...: the next row of c into the variables, in order
+                Dim rest = s.SkipWhile(Function(t) Not t.Isw("FROM")).Skip(1).ToList()
+                Dim rows = cursorRows(TSql.FirstWord(rest))
+                mFetchStatus = If(rows.Count > 0, 0, -1)
+                If rows.Count > 0 Then
+                    Dim row = rows.Dequeue()
+                    Dim vars = rest.Where(Function(t) t.Kind = TK.Var).ToList()
+                    For k = 0 To vars.Count - 1
+                        Assign(sc, vars(k).Text, row(k))
+                    Next
+                End If
+            Case "CLOSE" : cursorRows.Remove(TSql.FirstWord(s, 1))
+            Case "DEALLOCATE" : cursorQueries.Remove(TSql.FirstWord(s, 1))
             Case "ALTER"
                 If TSql.FirstWord(s, 1) = "INDEX" Then
                     ' ALTER INDEX ... ON t REBUILD (or REORGANIZE): SQLite keeps its indexes itself, so the
@@ -246,7 +283,6 @@ Friend Class Engine
                 textColumns = Nothing
                 Continue For
             End If
-            If typ.StartsWith("cursor") Then Throw New SqlError(40000, "The SQL Server stand-in does not run cursors.")
             If typ.StartsWith("as ") Then typ = typ.Substring(3).Trim()
             sc.Vars(item(f).Text) = New Variable With {.TypeName = typ}
             If eq >= 0 Then Assign(sc, item(f).Text, Scalar(item.Skip(eq + 1).ToList(), sc))

@@ -1,7 +1,7 @@
 ' SqlServerStandIn: a plain stand-in of the SQL Server database server for this project's runs and tests.
 ' SqlFunctions: the T-SQL functions SQLite lacks, added to SQLite under their T-SQL names (or the tsql_ names
 ' the rewriter gives them). Dates are kept as text 'yyyy-MM-dd HH:mm:ss.fff'.
-' STUFF, tsql_dateplus (a datetime + text, as the rewriter makes it) and tsql_xml_concat (FOR XML PATH('')) too.
+' STUFF, REPLICATE, tsql_dateplus (a datetime + text, as the rewriter makes it), tsql_xml_concat (FOR XML PATH('')), STDEV and STDEVP too.
 
 Friend Module SqlFunctions
 
@@ -308,6 +308,16 @@ Friend Module SqlFunctions
 
     ' STR(number [, length [, decimals]]): the number rounded to its decimals, right-aligned in length characters
     ' (10 and 0 by default); a number that does not fit gives length asterisks.
+    ''' <summary>REPLICATE(text, n): the text n times; NULL for a negative n.</summary>
+    <SqliteFunction(Name:="replicate", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Public Class FnReplicate
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            If IsNull(args(0), args(1)) OrElse Convert.ToInt32(args(1)) < 0 Then Return DBNull.Value
+            Return String.Concat(Enumerable.Repeat(Str(args(0)), Convert.ToInt32(args(1))))
+        End Function
+    End Class
+
     <SqliteFunction(Name:="str", Arguments:=-1, FuncType:=FunctionType.Scalar)>
     Public Class FnStr
         Inherits SqliteFunction
@@ -416,6 +426,35 @@ Friend Module SqlFunctions
     ''' rows' values (NULLs left out) joined without separator in the order of the keys ('A' ascending, 'D'
     ''' descending; text without regard to case), XML-escaped when escape is 1; NULL for no rows.
     ''' </summary>
+    ''' <summary>STDEV: the sample standard deviation of the values not NULL; NULL for fewer than two.</summary>
+    <SqliteFunction(Name:="stdev", Arguments:=1, FuncType:=FunctionType.Aggregate)>
+    Public Class FnStdev
+        Inherits SqliteFunction
+        Public Overrides Sub [Step](ByVal args() As Object, ByVal stepNumber As Integer, ByRef contextData As Object)
+            If contextData Is Nothing Then contextData = New List(Of Double)
+            If Not IsNull(args(0)) Then CType(contextData, List(Of Double)).Add(Convert.ToDouble(args(0), CultureInfo.InvariantCulture))
+        End Sub
+
+        Public Overrides Function Final(ByVal contextData As Object) As Object
+            Return Deviation(TryCast(contextData, List(Of Double)), 1)
+        End Function
+    End Class
+
+    ''' <summary>STDEVP: the population standard deviation of the values not NULL; NULL for none.</summary>
+    <SqliteFunction(Name:="stdevp", Arguments:=1, FuncType:=FunctionType.Aggregate)>
+    Public Class FnStdevP
+        Inherits FnStdev
+        Public Overrides Function Final(ByVal contextData As Object) As Object
+            Return Deviation(TryCast(contextData, List(Of Double)), 0)
+        End Function
+    End Class
+
+    Private Function Deviation(ByVal values As List(Of Double), ByVal lessBy As Integer) As Object
+        If values Is Nothing OrElse values.Count - lessBy < 1 Then Return DBNull.Value
+        Dim mean As Double = values.Average()
+        Return Math.Sqrt(values.Sum(Function(v) (v - mean) * (v - mean)) / (values.Count - lessBy))
+    End Function
+
     <SqliteFunction(Name:="tsql_xml_concat", Arguments:=-1, FuncType:=FunctionType.Aggregate)>
     Public Class FnXmlConcat
         Inherits SqliteFunction

@@ -4,7 +4,7 @@
 ' argument of DATEADD/DATEDIFF/DATEPART, + on strings, a datetime + a text (a date addition, not a concatenation),
 ' SCOPE_IDENTITY/@@IDENTITY, table hints, INSERT without INTO, #temp tables (SQLite TEMP tables of the session,
 ' SELECT ... INTO #t made CREATE TEMP TABLE "#t" AS SELECT ...), table variables (DECLARE @t TABLE (...): a TEMP table
-' "@t" of the session, as a #temp table), and, in CREATE TABLE, an IDENTITY column (made the table's rowid, so SQLite
+' "@t" of the session, as a #temp table), and, in CREATE TABLE, the filegroup (ON [PRIMARY]) and an IDENTITY column (made the table's rowid, so SQLite
 ' numbers the rows). CastColumns names the result columns a query gives as CAST(... AS bit/decimal/numeric) / CONVERT(bit, ...).
 
 Friend Enum TK
@@ -68,6 +68,7 @@ Friend Interface IRewriteContext
     ''' <summary>True for a table variable (DECLARE @t TABLE) of the batch.</summary>
     Function IsTableVar(ByVal name As String) As Boolean
     ReadOnly Property TranCount As Integer
+    ReadOnly Property FetchStatus As Integer
 End Interface
 
 Friend Module TSql
@@ -355,14 +356,17 @@ Friend Module TSql
             Case "SELECT"
                 If curKw = "INSERT" AndAlso Not hasValues Then Return False
                 If curKw = "WITH" Then Return False
-                Return Not {"UNION", "ALL", "EXCEPT", "INTERSECT"}.Contains(p)
+                Return Not {"UNION", "ALL", "EXCEPT", "INTERSECT", "FOR"}.Contains(p)   ' FOR: DECLARE c CURSOR FOR SELECT
             Case "SET"
                 Return curKw <> "UPDATE" OrElse hasSet
             Case "INSERT", "UPDATE", "DELETE"
                 Return p <> "ON" AndAlso p <> "FOR"
             Case "DECLARE", "EXEC", "EXECUTE", "RETURN", "PRINT", "IF", "ELSE", "WHILE", "BEGIN", "END", "COMMIT",
-                 "ROLLBACK", "SAVE", "USE", "TRUNCATE", "DROP", "CREATE", "ALTER", "GO", "RAISERROR"
+                 "ROLLBACK", "SAVE", "USE", "TRUNCATE", "DROP", "CREATE", "ALTER", "GO", "RAISERROR", "OPEN", "CLOSE", "DEALLOCATE"
                 Return True
+            Case "FETCH"
+                ' a cursor's FETCH, not OFFSET n ROWS FETCH NEXT m ROWS ONLY
+                Return p <> "ROWS" AndAlso p <> "ROW"
         End Select
         Return False
     End Function
@@ -461,7 +465,8 @@ Friend Module TSql
                         Case "@@IDENTITY" : L(i) = W("last_insert_rowid()")
                         Case "@@ROWCOUNT" : L(i) = W("changes()")
                         Case "@@TRANCOUNT" : L(i) = New Tok(TK.Num, ctx.TranCount.ToString())
-                        Case "@@ERROR", "@@FETCH_STATUS" : L(i) = New Tok(TK.Num, "0")
+                        Case "@@ERROR" : L(i) = New Tok(TK.Num, "0")
+                        Case "@@FETCH_STATUS" : L(i) = New Tok(TK.Num, ctx.FetchStatus.ToString())
                         Case "@@SPID" : L(i) = New Tok(TK.Num, "51")
                         Case "@@VERSION", "@@SERVERNAME" : L(i) = New Tok(TK.Str, "'SqlServerStandIn'")
                         Case Else : Throw New SqlError(137, "Must declare the scalar variable """ & t.Text & """.")
@@ -473,6 +478,11 @@ Friend Module TSql
                         L(i) = New Tok(TK.Quoted, """" & t.Text & """")
                         If isCreateTable AndAlso pv >= 0 AndAlso L(pv).Isw("TABLE") AndAlso PrevSig(L, pv) >= 0 AndAlso L(PrevSig(L, pv)).Isw("CREATE") Then L.Insert(pv, W("TEMP "))
                         i += 1
+                        Continue While
+                    End If
+                    If isCreateTable AndAlso depth = 0 AndAlso t.Isw("ON") AndAlso pv >= 0 AndAlso L(pv).Kind = TK.RParen Then
+                        ' the filegroup after the column list (ON [PRIMARY]): SQLite has none
+                        L.RemoveRange(i, L.Count - i)
                         Continue While
                     End If
                     If isCreateTable AndAlso t.Isw("IDENTITY") AndAlso pv >= 0 Then

@@ -75,7 +75,7 @@ Namespace Global.WicServicesStandIn
         End Function
 
         ''' <summary>
-        ''' The server's SessionSettings.xml in its folder: the central database as T1-T4 (encrypted as the programs
+        ''' The server's SessionSettings.xml in its folder: the central database as T1-T4 and its mail host and sender as S1-S2 (encrypted as the programs
         ''' decrypt them), offline (the managers' own agents call the managers here, not the web services).
         ''' </summary>
         Private Sub WriteSessionSettings(ByVal sqlServer As String, ByVal database As String, ByVal login As String, ByVal password As String, ByVal url As String)
@@ -93,6 +93,8 @@ Namespace Global.WicServicesStandIn
             settings.T2 = crypto.Encrypt(database, key, vector)
             settings.T3 = crypto.Encrypt(login, key, vector)
             settings.T4 = crypto.Encrypt(password, key, vector)
+            settings.S1 = crypto.Encrypt(System.Configuration.ConfigurationManager.AppSettings("MailServer"), key, vector)
+            settings.S2 = crypto.Encrypt(System.Configuration.ConfigurationManager.AppSettings("SystemEmail"), key, vector)
             Using writer As New StreamWriter(Path.Combine(folder, "SessionSettings.xml"))
                 Dim serializer As New Xml.Serialization.XmlSerializer(GetType(WIC.Common.SessionSettings))
                 serializer.Serialize(writer, settings)

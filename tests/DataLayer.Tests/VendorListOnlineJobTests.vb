@@ -404,6 +404,23 @@ Public Class VendorListOnlineJobTests
         Assert.Equal({14, 30}, {settings.MarVariables(False).DaysBetweenRecalculations, settings.MarVariables(True).DaysBetweenRecalculations})
     End Sub
 
+    ''' <summary>V8: Recalculate (frmMARManagement) works out a peer group's UPC MAR from the claims redeemed in the days
+    ''' evaluated: their average plus two standard deviations (the defaults: 5 claims at least).</summary>
+    <Fact>
+    Public Sub RecalculateSetsTheMarOfAUpcFromItsClaims()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, PEERGROUP) VALUES ('401', 'Aspen Market', '3', 1)")
+        central.ExecuteNonQuery("INSERT INTO EBTAUTHORIZEDUPC (UPCCD, STATECD, QUANTITY, ALLOWABLE, STARTDATE, ENDDATE, FOODCATEGORYCD, FOODSUBCATEGORYCD) VALUES ('000000004011', 'ST', 1, 'Y', '2020-01-01', '2099-01-01', '05', '001')")
+        Dim claims() As Decimal = {2D, 3D, 4D, 3D, 3D}
+        For k = 0 To claims.Length - 1
+            central.ExecuteNonQuery(String.Format("INSERT INTO FOODINSTRUMENTITEMREDEEMED (REDEEMEDITEMID, FOODINSTRUMENTID, DISTRIBUTIONITEMID, REDEEMEDQUANTITY, UPCCD, UPCPACKAGESIZEUNITS, CARDNUMBER, PURCHASEDATE, PAIDAMOUNT, CLAIMAMOUNT, TRANSACTIONCODE, VENDORID, FOODCATEGORYCD, FOODSUBCATEGORYCD) VALUES ({0}, {0}, 1, 1, '000000004011', 1, '600000000000000{1}', '{2:yyyy-MM-dd}', {3}, {3}, '305', '0000401', '05', '001')", 94010 + k, k, Date.Today.AddDays(-3 - k), claims(k)))
+        Next
+
+        ServiceInstance.VendorServices().CalculateEBTMAR(True)
+
+        Assert.Equal(4.41D, CDec(central.ExecuteScalar("SELECT MARUPC FROM EBTMAR WHERE PEERGROUP = 1 AND UPCCD = '4011'")))
+    End Sub
+
     ''' <summary>V13: Manage Web Access opened with no vendor listed (a new online applicant) takes the next applicant id,
     ''' the first one where there is none yet.</summary>
     <Fact>

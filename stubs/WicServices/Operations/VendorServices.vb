@@ -6,7 +6,7 @@
 ' Data picks from and its search of the EBT processor's redemptions (FOODINSTRUMENTITEMREDEEMED, by business day), the vendor
 ' file sent to the processor (041's export), the retail items (064 frmManageRetailItems), the vendors' above-50% flags (064 frmAbove50PercentVendors)
 ' the vendor's violations the Event Log's violation alert check reads (036 ctlEvents.CheckViolationAlert) and the settings
-' of the UPC MAR calculation (040 frmMARManagement, by 059's EBTMARVariables).
+' of the UPC MAR calculation and its Recalculate (040 frmMARManagement, by 059's EBTMARVariables and EBTMAR).
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -70,6 +70,14 @@ Namespace Global.WicServicesStandIn.Operations
             Dim variables As New WIC.Vendor.EBTMARVariables(data)
             variables.SaveMARVariables()
             Return variables.DataSet.GetXml()
+        End Function
+
+        ''' <summary>Recalculate of the UPC MAR window (040 frmMARManagement, overrideInterval True: whatever the days since
+        ''' the last run): 059's EBTMAR works out each peer group's new MARs from the redemptions of the days evaluated under
+        ''' the settings in force and saves them; the empty answer the window takes as done (an error goes back as a fault).</summary>
+        Public Function CalculateEBTMAR(ByVal overrideInterval As Boolean) As String
+            Call New WIC.Vendor.EBTMAR(New WIC.Vendor.dsEBTMAR()).CalculateMARs(overrideInterval)
+            Return String.Empty
         End Function
 
         ''' <summary>
