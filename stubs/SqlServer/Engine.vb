@@ -56,6 +56,7 @@ Friend Class Engine
     Private tranId As Long
     Private textColumns As HashSet(Of String)
     Private dateColumns As HashSet(Of String)
+    Private decimalColumns As HashSet(Of String)
     Private current As New Scope
     ''' <summary>Each view's columns written CAST(... AS bit/decimal/numeric), with their types; read from sqlite_master when first needed.</summary>
     Private viewBits As Dictionary(Of String, Dictionary(Of String, String))
@@ -75,6 +76,7 @@ Friend Class Engine
         If textColumns Is Nothing Then
             textColumns = New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
             dateColumns = New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+            decimalColumns = New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
             Dim tables As New List(Of String)
             Using cmd As New SqliteCommand("SELECT name FROM sqlite_master WHERE type IN ('table','view') UNION SELECT name FROM sqlite_temp_master WHERE type = 'table'", Conn)
                 Using r = cmd.ExecuteReader()
@@ -90,12 +92,23 @@ Friend Class Engine
                             Dim typ As String = Convert.ToString(r.GetValue(2)).ToUpperInvariant()
                             If typ.Contains("CHAR") OrElse typ.Contains("TEXT") OrElse typ = "SYSNAME" Then textColumns.Add(Convert.ToString(r.GetValue(1)))
                             If typ.Contains("DATE") Then dateColumns.Add(Convert.ToString(r.GetValue(1)))
+                            If typ.Contains("DECIMAL") OrElse typ.Contains("NUMERIC") OrElse typ.Contains("MONEY") Then decimalColumns.Add(Convert.ToString(r.GetValue(1)))
                         End While
                     End Using
                 End Using
             Next
         End If
         Return textColumns.Contains(name)
+    End Function
+
+    Public Function IsDecimalColumn(ByVal name As String) As Boolean Implements IRewriteContext.IsDecimalColumn
+        IsTextColumn(name)
+        Return decimalColumns.Contains(name)
+    End Function
+
+    Public Function IsDecimalVar(ByVal name As String) As Boolean Implements IRewriteContext.IsDecimalVar
+        Dim v As Variable = Nothing
+        Return current.Vars.TryGetValue(name, v) AndAlso (v.TypeName.StartsWith("decimal") OrElse v.TypeName.StartsWith("numeric") OrElse v.TypeName.Contains("money"))
     End Function
 
     ''' <summary>A column some table declares datetime, smalldatetime, date or datetime2.</summary>

@@ -2,7 +2,7 @@
 ' TSql: reads T-SQL into tokens, splits a batch into statements, and rewrites token by token only what SQLite
 ' does not take: owner prefixes (dbo.), [names], TOP n, ISNULL, LEFT/RIGHT, CONVERT and CAST, the date-part
 ' argument of DATEADD/DATEDIFF/DATEPART, + on strings, a datetime + a text (a date addition, not a concatenation),
-' SCOPE_IDENTITY/@@IDENTITY, table hints, INSERT without INTO, #temp tables (SQLite TEMP tables of the session,
+' SCOPE_IDENTITY/@@IDENTITY, a decimal column's or variable's division (as decimals), table hints, INSERT without INTO, #temp tables (SQLite TEMP tables of the session,
 ' SELECT ... INTO #t made CREATE TEMP TABLE "#t" AS SELECT ...), table variables (DECLARE @t TABLE (...): a TEMP table
 ' "@t" of the session, as a #temp table), and, in CREATE TABLE, the filegroup (ON [PRIMARY]) and an IDENTITY column (made the table's rowid, so SQLite
 ' numbers the rows). CastColumns names the result columns a query gives as CAST(... AS bit/decimal/numeric) / CONVERT(bit, ...).
@@ -69,6 +69,9 @@ Friend Interface IRewriteContext
     Function IsTableVar(ByVal name As String) As Boolean
     ReadOnly Property TranCount As Integer
     ReadOnly Property FetchStatus As Integer
+    ''' <summary>A column some table declares decimal, numeric or money, or a variable declared so.</summary>
+    Function IsDecimalColumn(ByVal name As String) As Boolean
+    Function IsDecimalVar(ByVal name As String) As Boolean
 End Interface
 
 Friend Module TSql
@@ -460,6 +463,13 @@ Friend Module TSql
                         Continue While
                     End If
                     L(i) = New Tok(TK.Var, t.Text.ToLowerInvariant())
+                Case TK.Op
+                    ' a decimal divided: SQL Server divides as decimals; SQLite, which keeps a whole decimal as an integer
+                    ' (4.00 as 4), would divide whole numbers (4 / 12 = 0)
+                    If t.Text = "/" AndAlso pv >= 0 AndAlso ((L(pv).IsName AndAlso ctx.IsDecimalColumn(L(pv).Name)) OrElse (L(pv).Kind = TK.Var AndAlso ctx.IsDecimalVar(L(pv).Text))) Then
+                        L.Insert(i, New Tok(TK.Space, " * 1.0 "))
+                        i += 1
+                    End If
                 Case TK.SysVar
                     Select Case t.Text.ToUpperInvariant()
                         Case "@@IDENTITY" : L(i) = W("last_insert_rowid()")
