@@ -1134,21 +1134,23 @@ Public Class frmMonitoringVisit
 
     Private Sub dgAreasForMonitoringTraining_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgAreasForMonitoringTraining.CellBeginEdit
         Try
-            ' Each edit of a sanction point cell swaps in a fresh up-down cell. It holds whole
-            ' numbers from 0 to 1000 and starts from the cell's current value.
+            ' Each edit of a sanction point cell sets up its up-down cell: whole numbers from 0 to
+            ' 1000, starting from the cell's current value.
             If e.ColumnIndex = Me.dgAreasForMonitoringTraining.Columns.Item("SanctionPoints").Index Then
 
                 Dim sp As Integer = CType(dgAreasForMonitoringTraining.Rows(e.RowIndex).Cells.Item(e.ColumnIndex).Value, Integer)
 
-                Dim msp As New WIC.Windows.Common.NumericUpDownCell()
+                ' The row's up-down cell is set up afresh rather than swapped (Mono's grid goes on editing the cell it began
+                ' with, so a swapped-out cell took the number typed and the row kept its old points).
+                Dim msp As WIC.Windows.Common.NumericUpDownCell = TryCast(dgAreasForMonitoringTraining.Rows(e.RowIndex).Cells.Item(e.ColumnIndex), WIC.Windows.Common.NumericUpDownCell)
+                If msp Is Nothing Then msp = New WIC.Windows.Common.NumericUpDownCell() With {.Value = sp}
                 msp.DecimalPlaces = 0D
                 msp.Increment = 1D
-                msp.Value = sp
                 msp.Maxvalue = 1000D
                 msp.Minvalue = 0D
                 msp.FormatString = "0"
 
-                dgAreasForMonitoringTraining.Rows(e.RowIndex).Cells.Item("SanctionPoints") = msp
+                If dgAreasForMonitoringTraining.Rows(e.RowIndex).Cells.Item("SanctionPoints") IsNot msp Then dgAreasForMonitoringTraining.Rows(e.RowIndex).Cells.Item("SanctionPoints") = msp
 
                 dgAreasForMonitoringTraining.Rows(e.RowIndex).Cells.Item("SanctionPoints").Style = StyleNorm
 
