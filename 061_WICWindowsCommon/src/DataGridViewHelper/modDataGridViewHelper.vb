@@ -154,7 +154,9 @@ Namespace DataGridViewHelper
 
             For Each Col In dgv.Columns
                 If Not Col.Visible Then Continue For
-                Col.Width = (((Col.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True) * (100 - MinusPercent)) / 100))
+                ' The grid sizes the column to its preferred width first (Mono's GetPreferredWidth gives the minimum width, 5).
+                dgv.AutoResizeColumn(Col.Index, DataGridViewAutoSizeColumnMode.AllCells)
+                Col.Width = (((Col.Width * (100 - MinusPercent)) / 100))
             Next
         End Sub
 
