@@ -1155,7 +1155,9 @@ Public Class frmSendFormLetters
                             ' position in ColumnOrder becomes both the display position and
                             ' the index into ColumnFormat, ColumnMinWidth and ColumnHeading.
                             ' Adding a column to one list without the same position in the
-                            ' others shifts every later heading, format and width.
+                            ' others shifts every later heading, format and width. The lists are read
+                            ' by the key's position, not by DisplayIndex read back (Mono's grid moves the
+                            ' columns already placed as it sets one, so the read-back gave another column's).
                             .DisplayIndex = ColumnOrder.IndexOf(key)
 
                             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -1163,15 +1165,15 @@ Public Class frmSendFormLetters
                             .DefaultCellStyle.NullValue = String.Empty
 
                             'Set the format of the cell
-                            .DefaultCellStyle.Format = ColumnFormat(.DisplayIndex)
+                            .DefaultCellStyle.Format = ColumnFormat(ColumnOrder.IndexOf(key))
 
-                            .MinimumWidth = CInt(ColumnMinWidth(.DisplayIndex))
+                            .MinimumWidth = CInt(ColumnMinWidth(ColumnOrder.IndexOf(key)))
                             ' Columns start at their minimum width, and the user can widen
                             ' them.
                             .Width = .MinimumWidth
 
                             ' Heading
-                            .HeaderText = ColumnHeading(.DisplayIndex)
+                            .HeaderText = ColumnHeading(ColumnOrder.IndexOf(key))
                             .AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
                             .HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomLeft
                             ' Ordering comes only from the order-by buttons, which sort the
