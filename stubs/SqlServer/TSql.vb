@@ -2,9 +2,9 @@
 ' TSql: reads T-SQL into tokens, splits a batch into statements, and rewrites token by token only what SQLite
 ' does not take: owner prefixes (dbo.), [names], TOP n, ISNULL, LEFT/RIGHT, CONVERT and CAST, the date-part
 ' argument of DATEADD/DATEDIFF/DATEPART, + on strings, a datetime + a text (a date addition, not a concatenation),
-' SCOPE_IDENTITY/@@IDENTITY, table hints, INSERT without INTO, #temp tables (SQLite TEMP tables of the session,
+' SCOPE_IDENTITY/@@IDENTITY, a decimal column's or variable's division (as decimals), table hints, INSERT without INTO, #temp tables (SQLite TEMP tables of the session,
 ' SELECT ... INTO #t made CREATE TEMP TABLE "#t" AS SELECT ...), table variables (DECLARE @t TABLE (...): a TEMP table
-' "@t" of the session, as a #temp table), and, in CREATE TABLE, an IDENTITY column (made the table's rowid, so SQLite
+' "@t" of the session, as a #temp table), and, in CREATE TABLE, the filegroup (ON [PRIMARY]) and an IDENTITY column (made the table's rowid, so SQLite
 ' numbers the rows). CastColumns names the result columns a query gives as CAST(... AS bit/decimal/numeric) / CONVERT(bit, ...).
 
 Friend Enum TK
@@ -68,6 +68,10 @@ Friend Interface IRewriteContext
     ''' <summary>True for a table variable (DECLARE @t TABLE) of the batch.</summary>
     Function IsTableVar(ByVal name As String) As Boolean
     ReadOnly Property TranCount As Integer
+    ReadOnly Property FetchStatus As Integer
+    ''' <summary>A column some table declares decimal, numeric or money, or a variable declared so.</summary>
+    Function IsDecimalColumn(ByVal name As String) As Boolean
+    Function IsDecimalVar(ByVal name As String) As Boolean
 End Interface
 
 Friend Module TSql
@@ -355,14 +359,17 @@ Friend Module TSql
             Case "SELECT"
                 If curKw = "INSERT" AndAlso Not hasValues Then Return False
                 If curKw = "WITH" Then Return False
-                Return Not {"UNION", "ALL", "EXCEPT", "INTERSECT"}.Contains(p)
+                Return Not {"UNION", "ALL", "EXCEPT", "INTERSECT", "FOR"}.Contains(p)   ' FOR: DECLARE c CURSOR FOR SELECT
             Case "SET"
                 Return curKw <> "UPDATE" OrElse hasSet
             Case "INSERT", "UPDATE", "DELETE"
                 Return p <> "ON" AndAlso p <> "FOR"
             Case "DECLARE", "EXEC", "EXECUTE", "RETURN", "PRINT", "IF", "ELSE", "WHILE", "BEGIN", "END", "COMMIT",
-                 "ROLLBACK", "SAVE", "USE", "TRUNCATE", "DROP", "CREATE", "ALTER", "GO", "RAISERROR"
+                 "ROLLBACK", "SAVE", "USE", "TRUNCATE", "DROP", "CREATE", "ALTER", "GO", "RAISERROR", "OPEN", "CLOSE", "DEALLOCATE"
                 Return True
+            Case "FETCH"
+                ' a cursor's FETCH, not OFFSET n ROWS FETCH NEXT m ROWS ONLY
+                Return p <> "ROWS" AndAlso p <> "ROW"
         End Select
         Return False
     End Function
@@ -457,12 +464,20 @@ Friend Module TSql
                         Continue While
                     End If
                     L(i) = New Tok(TK.Var, t.Text.ToLowerInvariant())
+                Case TK.Op
+                    ' a decimal divided: SQL Server divides as decimals; SQLite, which keeps a whole decimal as an integer
+                    ' (4.00 as 4), would divide whole numbers (4 / 12 = 0)
+                    If t.Text = "/" AndAlso pv >= 0 AndAlso ((L(pv).IsName AndAlso ctx.IsDecimalColumn(L(pv).Name)) OrElse (L(pv).Kind = TK.Var AndAlso ctx.IsDecimalVar(L(pv).Text))) Then
+                        L.Insert(i, New Tok(TK.Space, " * 1.0 "))
+                        i += 1
+                    End If
                 Case TK.SysVar
                     Select Case t.Text.ToUpperInvariant()
                         Case "@@IDENTITY" : L(i) = W("last_insert_rowid()")
                         Case "@@ROWCOUNT" : L(i) = W("changes()")
                         Case "@@TRANCOUNT" : L(i) = New Tok(TK.Num, ctx.TranCount.ToString())
-                        Case "@@ERROR", "@@FETCH_STATUS" : L(i) = New Tok(TK.Num, "0")
+                        Case "@@ERROR" : L(i) = New Tok(TK.Num, "0")
+                        Case "@@FETCH_STATUS" : L(i) = New Tok(TK.Num, ctx.FetchStatus.ToString())
                         Case "@@SPID" : L(i) = New Tok(TK.Num, "51")
                         Case "@@VERSION", "@@SERVERNAME" : L(i) = New Tok(TK.Str, "'SqlServerStandIn'")
                         Case Else : Throw New SqlError(137, "Must declare the scalar variable """ & t.Text & """.")
@@ -474,6 +489,11 @@ Friend Module TSql
                         L(i) = New Tok(TK.Quoted, """" & t.Text & """")
                         If isCreateTable AndAlso pv >= 0 AndAlso L(pv).Isw("TABLE") AndAlso PrevSig(L, pv) >= 0 AndAlso L(PrevSig(L, pv)).Isw("CREATE") Then L.Insert(pv, W("TEMP "))
                         i += 1
+                        Continue While
+                    End If
+                    If isCreateTable AndAlso depth = 0 AndAlso t.Isw("ON") AndAlso pv >= 0 AndAlso L(pv).Kind = TK.RParen Then
+                        ' the filegroup after the column list (ON [PRIMARY]): SQLite has none
+                        L.RemoveRange(i, L.Count - i)
                         Continue While
                     End If
                     If isCreateTable AndAlso t.Isw("IDENTITY") AndAlso pv >= 0 Then
