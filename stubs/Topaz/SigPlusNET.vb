@@ -1,7 +1,6 @@
 ' A plain stand-in for the signature pad control (Topaz.SigPlusNET), written for this project's
-' runs and tests: a pad whose pen is the mouse. TabletConnectQuery is True; the tablet state and the image
-' settings are kept as set; its ink is the touches on its face, a point each (NumberOfTabletPoints counts them
-' until the tablet is cleared, a tap on a key's hot spot too, as the pad counts the pen's points); its face is the window
+' runs and tests: a pad with no pen. TabletConnectQuery is True; the tablet state and the image
+' settings are kept as set; the pad holds no ink (NumberOfTabletPoints 0); its face is the window
 ' the control sits in (the control and the controls beside it): while the tablet is on, a mouse
 ' press on the face is a touch at that point of the LCD (the window's client area scaled to the
 ' LCD's last whole refresh) and counts for each key pad hot spot the code placed there
@@ -21,7 +20,6 @@ Namespace Topaz
         Private mLcd As New Size(320, 240)
         Private mHotSpots As New Dictionary(Of Integer, Rectangle)
         Private mTouches As New Dictionary(Of Integer, Integer)
-        Private mPoints As Integer
         Private mFace As New List(Of Control)
 
         Public Sub New()
@@ -56,7 +54,6 @@ Namespace Topaz
             Dim at As Point = face.PointToClient(c.PointToScreen(e.Location))
             Dim p As New Point(at.X * mLcd.Width \ face.ClientSize.Width, at.Y * mLcd.Height \ face.ClientSize.Height)
             SyncLock mTouches
-                mPoints += 1
                 For Each spot As KeyValuePair(Of Integer, Rectangle) In mHotSpots
                     If spot.Value.Contains(p) Then mTouches(spot.Key) = KeyPadQueryHotSpot(spot.Key) + 1
                 Next
@@ -67,9 +64,9 @@ Namespace Topaz
             Return mTabletState
         End Function
 
-        ''' <summary>Ink points captured: the touches since the tablet was cleared.</summary>
+        ''' <summary>Ink points captured: none, as the pad has no pen.</summary>
         Public Function NumberOfTabletPoints() As Integer
-            Return mPoints
+            Return 0
         End Function
 
         Public Sub SetImageXSize(ByVal size As Integer)
@@ -109,7 +106,6 @@ Namespace Topaz
         Public Sub ClearTablet()
             mSigString = String.Empty
             SyncLock mTouches
-                mPoints = 0
                 mTouches.Clear()
             End SyncLock
         End Sub

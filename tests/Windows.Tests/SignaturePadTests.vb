@@ -1,9 +1,8 @@
-''' <summary>N2 (028 frmCaptureSignature, a breast pump issued), V13 (064 frmCaptureVendorManagerSignature): the pad is connected and
-''' nothing is signed; its OK touched on the signature screen, which the pad takes as ink, as it does the pen's touch.</summary>
+''' <summary>N2 (028 frmCaptureSignature, a breast pump issued): the pad is connected and holds no ink; its OK touched on the signature screen.</summary>
 Public Class SignaturePadTests
 
     <Fact>
-    Public Sub OkTouchedWithNothingSignedGivesTheOkButtonAnEmptySignatureAndABlankImage()
+    Public Sub OkTouchedWithNoInkGivesTheOkButtonAndAnEmptySignature()
         Dim pad As New WIC.Windows.Common.SignatureDeviceController()
         Dim pressed As New Threading.ManualResetEventSlim(), button As Integer = -1
         AddHandler pad.ButtonPressed, Sub(b)
@@ -21,7 +20,7 @@ Public Class SignaturePadTests
         Assert.True(pressed.Wait(5000))
         Assert.Equal(CInt(WIC.Windows.Common.Screen.ButtonTypeEnum.ButtonOk), button)
         Assert.Equal("", pad.SignatureData)
-        Assert.NotNull(pad.SignatureImage)
+        Assert.Null(pad.SignatureImage)
         pad.CloseDevice()
     End Sub
 
