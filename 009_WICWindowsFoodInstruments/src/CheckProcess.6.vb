@@ -252,12 +252,12 @@ Partial Public Class CheckProcess
                                 If FoodInstrument.DeliverySystemType <> Enums.DeliverySystemType.DirectShipment And FoodInstrument.FoodInstrumentItems.Count > 0 Then
                                     For Each benIssuance As BenefitsIssuance In MemberIssuanceData.BenefitsIssuanceSet
                                         ' A benefit issuance is matched to a distributed set by
-                                        ' PrintedFDTU and LDTU. Clearing DirectShip on it makes
-                                        ' the redistribution below treat those items as regular
-                                        ' issuance.
+                                        ' PrintedFDTU and LDTU, and its item to the instrument by
+                                        ' food item. Clearing DirectShip on it makes the
+                                        ' redistribution below treat that item as regular issuance.
                                         If benIssuance.PrintedFDTU = fis.PrintedFDTU And benIssuance.LDTU = fis.LastUseDate Then
                                             For Each benItem As BenefitsIssuanceItem In benIssuance.BenefitsIssuanceItems
-                                                If benItem.DirectShip Then
+                                                If benItem.DirectShip AndAlso benItem.FooditemID = FoodInstrument.FoodInstrumentItems(0).FoodItemId Then
                                                     benItem.DirectShip = False
                                                     directshipwithdistruleset = True
                                                 End If
