@@ -113,3 +113,37 @@ Public Class ChangeHouseholdIdJobTests
     End Sub
 
 End Class
+
+''' <summary>
+''' F5/F6 direct-ship items: after a set is issued or replaced with an item confirmed for direct shipment, 009
+''' CheckProcess.PrintDirectShipOrdersAndReceipts merges the order and receipt from GetDirectShipmentOrderNotifications
+''' (uspDirectShipmentGetOrderNotifications) for the instrument's serial number.
+''' </summary>
+Public Class DirectShipmentOrderJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub AShippedInstrumentGivesItsOrderWithTheShipToAddressAndARegularCheckNone()
+        AddHousehold("10000002")
+        AddMember("20000002", "10000002", "Maya", Today.AddYears(-28), "P")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE, FIRSTUSEDATE, LASTUSEDATE, MAILED, CREATEUSERID, CREATEDTTM) VALUES (1, '20000002', '010', '011', 'P', '{0:yyyy-MM-dd}', '{0:yyyyMM}', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', 'N', 'setup', '{0:yyyy-MM-dd}')", Today)
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, DELIVERYSYSTEMTYPE, SERIALNO, ShipTo, ShipToAddress, ShipToCity, ShipToStateCD, ShipToZIPCode, CREATEUSERID, CREATEDTTM) VALUES (1, 1, 'C', '1', NULL, NULL, NULL, NULL, NULL, 'setup', '{0:yyyy-MM-dd}'), (2, 1, 'S', '2', 'P', '40 OAK LANE', 'Capital City', 'ZZ', '990020000', 'setup', '{0:yyyy-MM-dd}')", Today)
+        Exec("INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY, FOODITEMID, CREATEUSERID, CREATEDTTM) VALUES (1, 202, 36, 102, 'setup', '{0:yyyy-MM-dd}'), (2, 206, 4, 104, 'setup', '{0:yyyy-MM-dd}')", Today)
+        Dim agent = Instance.FoodInstrumentServiceAgent()
+
+        Dim order = agent.GetDirectShipmentOrderNotifications("2")
+        Assert.Equal(1, order.Count)
+        Dim item = CType(order(0), DirectShipmentNotificationItem)
+        Assert.Equal("20000002", item.StateWicID)
+        Assert.Contains("Maya", item.ParticipantName)
+        Assert.Equal("40 OAK LANE", item.ShipToAddress)
+        Assert.Equal("Milk, lactose-free, 1 gallon, shipped", item.ItemDescription)
+        Assert.Empty(agent.GetDirectShipmentOrderNotifications("1"))
+    End Sub
+
+End Class
