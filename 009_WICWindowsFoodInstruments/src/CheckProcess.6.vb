@@ -257,7 +257,7 @@ Partial Public Class CheckProcess
                                         ' redistribution below treat that item as regular issuance.
                                         If benIssuance.PrintedFDTU = fis.PrintedFDTU And benIssuance.LDTU = fis.LastUseDate Then
                                             For Each benItem As BenefitsIssuanceItem In benIssuance.BenefitsIssuanceItems
-                                                If benItem.DirectShip AndAlso benItem.FooditemID = FoodInstrument.FoodInstrumentItems(0).FoodItemId Then
+                                                If benItem.DirectShip AndAlso FoodInstrument.FoodInstrumentItems.Cast(Of FoodInstrumentItem)().Any(Function(item) item.FoodItemId = benItem.FooditemID) Then
                                                     benItem.DirectShip = False
                                                     directshipwithdistruleset = True
                                                 End If
