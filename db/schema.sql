@@ -7225,6 +7225,12 @@ LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
 LEFT JOIN CERTCONTACT c ON c.CERTIFICATIONID = CASE WHEN m.PENDINGCERTIFICATIONID > 0 THEN m.PENDINGCERTIFICATIONID ELSE m.CERTIFICATIONID END
 LEFT JOIN WICSTATUS ws ON ws.WICSTATUS = m.WICSTATUS;
 
+-- V_LINK_MOTHER_TO_CHILDREN: Mapping/ParticipantLinkItemMapping.vb (055 ParticipantManager.GetPossibleChildren, the
+-- infants a postpartum woman's infants dialog (062 frmAddInfantInfo) links, found by a birth date about her delivery date).
+CREATE VIEW V_LINK_MOTHER_TO_CHILDREN AS
+SELECT m.STATEWICID, m.HOUSEHOLDID, IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, '') AS Name, m.DATEOFBIRTH
+FROM MEMBER m WHERE m.WICSTATUS IN ('I', 'C');
+
 -- V_HOWHEARD (a view in the product; a table here): Mapping/Mappings.2.vb
 CREATE TABLE V_HOWHEARD (
     AGENCYID varchar(3) NULL,
