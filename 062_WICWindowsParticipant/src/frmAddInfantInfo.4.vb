@@ -131,7 +131,7 @@ Partial Public Class frmAddInfantInfo
                         uccDateOfSupplementalFeeding.Value = mSelectedInfant.Child.SupplementalFeedingBeganDate
                     End If
 
-                    If IsDate(mSelectedInfant.Child.SolidsIntroducedDate) Then
+                    If mSelectedInfant.Child.SolidsIntroducedDate > Date.MinValue Then
                         ' The solids date control is enabled only when a date exists;
                         ' otherwise its enabled state is unchanged.
                         uccDateSolidsIntroduced.Enabled = True
