@@ -136,4 +136,18 @@ Public Class ParticipantFolderJobTests
         End Using
     End Sub
 
+    ''' <summary>P12, certifying a postpartum woman: her infants dialog (062 frmAddInfantInfo) offers the healthy birth status
+    ''' under the healthy-term code 0 (its code 1 disables the birth fields) and links the infant born on her delivery date.</summary>
+    <Fact>
+    Public Sub TheInfantsDialogOffersAHealthyStatusAndLinksTheInfantBornOnTheDeliveryDate()
+        AddHousehold("10000045", "20000045", "20000046")
+        AddMember("20000047", "10000045", "Lily", "2026-11-25", "I")
+
+        Dim healthy = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.HealthStatus, False, False).Cast(Of WIC.LocalCache.DictionaryListItem)().Single(Function(i) i.Description = "Healthy")
+        Dim children = Instance.ParticipantServicesAgent().GetPossibleChildren(#11/25/2026#)
+
+        Assert.Equal("0", healthy.ExternalID)
+        Assert.Equal({"20000047"}, children.Cast(Of ParticipantLinkItem)().Select(Function(c) c.StateWicId))
+    End Sub
+
 End Class
