@@ -50,6 +50,7 @@ Partial Class frmParticipantList
     Friend WithEvents tbbInitialContact As System.Windows.Forms.ToolBarButton
     Friend WithEvents tbbClinicCaseload As System.Windows.Forms.ToolBarButton
     Private WithEvents miFoodInstrumentDisposition As System.Windows.Forms.MenuItem
+    Private WithEvents miEBTFoodInstrumentDisposition As System.Windows.Forms.MenuItem
 	Public WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
 
 End Class

@@ -18,7 +18,7 @@ Partial Public Class frmParticipantList
         End Try
     End Sub
 
-    Private Sub miEBTFoodInstrumentDisposition_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub miEBTFoodInstrumentDisposition_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miEBTFoodInstrumentDisposition.Click
         Cursor = Cursors.WaitCursor
         Try
             If WIC.Shared.Security.ApplicationManager.CurrentStaffMember.HasPermission( _

@@ -56,6 +56,7 @@ Partial Public Class frmParticipantList
         Me.miRescheduleBlockofAppointments = New System.Windows.Forms.MenuItem
         Me.miViewParticipantTransferHistory = New System.Windows.Forms.MenuItem
         Me.miFoodInstrumentDisposition = New System.Windows.Forms.MenuItem
+        Me.miEBTFoodInstrumentDisposition = New System.Windows.Forms.MenuItem
         Me.miBreastfeedingCounselorBreastpumpIssuanceHistory = New System.Windows.Forms.MenuItem
         Me.miMissedAppointmentsFollowup = New System.Windows.Forms.MenuItem
         Me.mnuLocalAgencyOutreach = New System.Windows.Forms.MenuItem
@@ -461,7 +462,7 @@ Partial Public Class frmParticipantList
         '
         Me.mnuActivities.Index = 2
         Me.mnuActivities.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.miBuildMasterCalendar, Me.miWorkwithOnsiteGroup, Me.miViewAppointmentsforDate, Me.miRescheduleBlockofAppointments, Me.miViewParticipantTransferHistory, Me.miFoodInstrumentDisposition, Me.miBreastfeedingCounselorBreastpumpIssuanceHistory, Me.miMissedAppointmentsFollowup, Me.mnuLocalAgencyOutreach, Me.miClinicCaseLoad, Me.miCountyCaseLoad, Me.miAssignedCaseload, Me.miCalculateEligibleCaseLoad, Me.miPartcipantInvestigationResults, Me.miInventoryMgmt, Me.miManageConsignedBreastpumps, Me.miRecordReplacementItem, Me.miDirectShipManagement, Me.miPotentialDuplicateParticipants, Me.miBatchIssueResolution, Me.miViewServiceSiteRedemptions})
-        Me.mnuActivities.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.miBuildMasterCalendar, Me.miWorkwithOnsiteGroup, Me.miViewAppointmentsforDate, Me.miRescheduleBlockofAppointments, Me.miViewParticipantTransferHistory, Me.miFoodInstrumentDisposition, Me.miBreastfeedingCounselorBreastpumpIssuanceHistory, Me.miMissedAppointmentsFollowup, Me.mnuLocalAgencyOutreach, Me.miClinicCaseLoad, Me.miCountyCaseLoad, Me.miAssignedCaseload, Me.miCalculateEligibleCaseLoad, Me.miPartcipantInvestigationResults, Me.miInventoryMgmt, Me.miManageConsignedBreastpumps, Me.miRecordReplacementItem, Me.miDirectShipManagement, Me.miPotentialDuplicateParticipants, Me.miBatchIssueManagement})
+        Me.mnuActivities.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.miBuildMasterCalendar, Me.miWorkwithOnsiteGroup, Me.miViewAppointmentsforDate, Me.miRescheduleBlockofAppointments, Me.miViewParticipantTransferHistory, Me.miFoodInstrumentDisposition, Me.miBreastfeedingCounselorBreastpumpIssuanceHistory, Me.miMissedAppointmentsFollowup, Me.mnuLocalAgencyOutreach, Me.miClinicCaseLoad, Me.miCountyCaseLoad, Me.miAssignedCaseload, Me.miCalculateEligibleCaseLoad, Me.miPartcipantInvestigationResults, Me.miInventoryMgmt, Me.miManageConsignedBreastpumps, Me.miRecordReplacementItem, Me.miDirectShipManagement, Me.miPotentialDuplicateParticipants, Me.miBatchIssueManagement, Me.miEBTFoodInstrumentDisposition})
         Me.mnuActivities.Text = "&Activities"
         '
         'miBuildMasterCalendar
@@ -630,6 +631,8 @@ Partial Public Class frmParticipantList
         '
         Me.miViewServiceSiteRedemptions.Index = 20
         Me.miViewServiceSiteRedemptions.Text = "View Service Site Redempti&ons"
+        Me.miEBTFoodInstrumentDisposition.Index = 21
+        Me.miEBTFoodInstrumentDisposition.Text = "&EBT Food Instrument Disposition"
         '
         'mnuBreastFeeding
         '
