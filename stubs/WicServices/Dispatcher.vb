@@ -304,9 +304,10 @@ Namespace Global.WicServicesStandIn
             Return XmlReader.Create(New StringReader(copy.OuterXml))
         End Function
 
-        ''' <summary>A value as the proxy reads it: where it reads text and the server has an object, Answers.ToText.</summary>
+        ''' <summary>A value as the proxy reads it: where it reads text, or an Object (which its callers read as text) and
+        ''' the server has a business object, Answers.ToText.</summary>
         Private Shared Function ToWire(ByVal value As Object, ByVal wire As Type) As Object
-            If wire IsNot GetType(String) Then Return value
+            If wire IsNot GetType(String) AndAlso Not (wire Is GetType(Object) AndAlso (TypeOf value Is BusinessObject OrElse TypeOf value Is BusinessObjectCollection)) Then Return value
             Return Answers.ToText(value)
         End Function
 

@@ -51,3 +51,34 @@ Public Class DirectShipmentJobTests
         Assert.Equal({"60000611 Ivy 8 Infant formula, 12 oz can"}, found.Select(Function(f) f.BenefitNumber & " " & f.FirstName & " " & f.Quantity & " " & f.Description))
     End Sub
 End Class
+
+''' <summary>
+''' P11 Direct shipment redemption at the state office (009 frmDirectShipmentItemRedemption's OK, online:
+''' FoodInstrumentServiceAgent.SaveFoodInstruments through the web services, whose answer the agent reads back).
+''' </summary>
+Public Class DirectShipmentRedemptionOnlineJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    <Fact>
+    Public Sub ThePaidAmountAndDateEnteredForADirectShippedItemAreSavedAndReadBack()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, DELIVERYSYSTEMTYPE) VALUES (70099, 70011, '60000099', 'S')")
+        Dim agent = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent()
+        Dim fi As WIC.FoodInstruments.FoodInstrument = agent.GetFoodInstrumentByID("70099")
+        fi.PaidAmount = "7.50"
+        fi.PaidDate = #12/10/2026#
+        Dim fis As New WIC.FoodInstruments.FoodInstruments
+        fis.Add(fi)
+
+        Dim saved = agent.SaveFoodInstruments(fis)
+
+        Assert.Equal("60000099", CType(saved(0), WIC.FoodInstruments.FoodInstrument).SerialNo)
+        Assert.Equal("7.5 2026-12-10", CStr(mServices.NewCentralHelper().ExecuteScalar("SELECT PAIDAMT || ' ' || substr(PAIDDATE, 1, 10) FROM FOODINSTRUMENT WHERE FOODINSTRUMENTID = 70099")))
+    End Sub
+End Class
