@@ -15,7 +15,8 @@ Partial Public Class VendorManager
     ''' Every compliance buy participant, in the column order SaveComplianceBuyParticipants reads
     ''' back: id, first name, middle initial, last name, StateWicId, the create and modify
     ''' audit columns, then PKey (the id again), InUse (1 when a compliance buy names the
-    ''' participant's StateWicId, so it may not be deleted) and Name ("First Last").
+    ''' participant's StateWicId, so it may not be deleted), Name ("First Last"), then the household and date of
+    ''' birth that 064 frmComplianceBuyManagement gives the compliance buy.
     ''' </summary>
     Public Function GetComplianceBuyParticipants() As DataTable
         Try
@@ -24,7 +25,7 @@ Partial Public Class VendorManager
             sql.AppendLine("       P.CreateUserID, P.CreateDtTm, P.ModifyUserID, P.ModifyDtTm,")
             sql.AppendLine("       P.ComplianceBuyParticipantID AS PKey,")
             sql.AppendLine("       CASE WHEN EXISTS (SELECT 1 FROM ComplianceBuy CB WHERE CB.StateWicId = P.StateWicId) THEN 1 ELSE 0 END AS InUse,")
-            sql.AppendLine("       P.FirstName + ' ' + P.LastName AS Name")
+            sql.AppendLine("       P.FirstName + ' ' + P.LastName AS Name, P.HouseholdID, P.DateOfBirth")
             sql.AppendLine("FROM ComplianceBuyParticipant P")
             sql.AppendLine("ORDER BY P.LastName, P.FirstName")
             Dim result As DataTable = DBHelper.ExecuteDataSet(sql.ToString).Tables(0).Copy()

@@ -4,7 +4,7 @@
 ' which the agent's offline branch calls; the Participant Folder asks it as it opens a participant of an EBT clinic), as
 ' the Translator's XML of the mode's number that the agent reads; the active food distribution items as one table (064
 ' frmComplianceBuyManagement's benefit grids list each one's DESCRIPTION by its DISTRIBUTIONITEMID), the rows 050's
-' FoodDistributionItemMapping reads; the EBT categories and subcategories (064 frmEBTRedemption, the EBT transaction
+' FoodDistributionItemMapping reads with the food item its purchase size names (FOODITEMID, which the benefit set takes); the EBT categories and subcategories (064 frmEBTRedemption, the EBT transaction
 ' history, 066 frmCatSubcatMaint), as the agent's offline branch loads them (050 EbtCategories), and their save
 ' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read the saved data set back); the
 ' food price multipliers' save (040 frmMaintainFoodPriceMultipliers); the national UPC file's import (066 frmUPCImport).
@@ -25,7 +25,7 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function GetActiveFoodDistributionItems() As DataTable
             Dim items As New DataTable("FOODDISTRIBUTIONITEM")
             Try
-                DBHelper.FillTable("SELECT * FROM FOODDISTRIBUTIONITEM WHERE ACTIVE = 'Y' ORDER BY DESCRIPTION", items)
+                DBHelper.FillTable("SELECT D.*, (SELECT MIN(P.FOODITEMID) FROM ITEMPURCHASESIZE P WHERE P.DISTRIBUTIONITEMID = D.DISTRIBUTIONITEMID) AS FOODITEMID FROM FOODDISTRIBUTIONITEM D WHERE D.ACTIVE = 'Y' ORDER BY D.DESCRIPTION", items)
             Finally
                 DBHelper.DatabaseConnection.Close()
             End Try
