@@ -267,7 +267,10 @@ Public Class VendorListOnlineJobTests
         Assert.Contains("2031", ServiceInstance.VendorServices().GetHighRiskFiscalYears())
     End Sub
 
-    ''' <summary>V9: a compliance buy participant added in Compliance Participants is saved with a WIC id of its own and listed.</summary>
+    ''' <summary>
+    ''' V9: a compliance buy participant added in Compliance Participants is saved with a WIC id of its own and listed with
+    ''' the household the buy takes; Compliance Buy Benefits' items carry the food item of their purchase size.
+    ''' </summary>
     <Fact>
     Public Sub AComplianceBuyParticipantIsSavedAndListed()
         Dim participants As DataTable = ServiceInstance.VendorServices().GetComplianceBuyParticipants()
@@ -278,6 +281,8 @@ Public Class VendorListOnlineJobTests
         Dim saved = ServiceInstance.VendorServices().GetComplianceBuyParticipants().Select("LastName = 'Buyer'").Single()
         Assert.Equal("Jane Buyer", saved("Name"))
         Assert.NotEqual("", CStr(saved("StateWicId")))
+        Assert.True(IsDBNull(saved("HOUSEHOLDID")))
+        Assert.Equal(102, CInt(ServiceInstance.FoodInstrumentServices().GetActiveFoodDistributionItems().Select("DISTRIBUTIONITEMID = 202")(0)("FOODITEMID")))
     End Sub
 
     ''' <summary>
