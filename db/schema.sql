@@ -10433,13 +10433,13 @@ CREATE TABLE V_VENDOR_NO_REDEMPTIONS (
     CURRENTSTATUS varchar(1) NULL
 );
 
--- V_VENDOR_OWNERS (a view in the product; a table here): Mapping/VendorOwnerListItemMapping.vb
-CREATE TABLE V_VENDOR_OWNERS (
-    VENDORID varchar(6) NULL,
-    OWNERNAME1 varchar(50) NULL,
-    OWNERNAME2 varchar(25) NULL,
-    CREATEDTTM datetime NULL
-);
+-- V_VENDOR_OWNERS (059 Mapping/VendorOwnerListItemMapping.vb; VendorFolder's printed profile): each vendor's active
+-- owners (ContactCrossRef 'Owner') by the contact's name.
+CREATE VIEW V_VENDOR_OWNERS AS
+SELECT CAST(x.TableKey AS varchar(6)) AS VENDORID, IFNULL(c.FirstName, '') || ' ' || IFNULL(c.LastName, '') AS OWNERNAME1,
+       NULL AS OWNERNAME2, x.CreateDtTm AS CREATEDTTM
+FROM ContactCrossRef x JOIN Contact c ON c.ContactID = x.ContactID
+WHERE x.TableName = 'VENDOR' AND x.ContactType = 'Owner' AND x.Active = 'Y';
 
 -- V_VENDOR_PENDING_PRICELISTITEMS (a view in the product; a table here): Mapping/VendorPendingPriceListItemsMapping.vb
 CREATE TABLE V_VENDOR_PENDING_PRICELISTITEMS (
