@@ -37,7 +37,7 @@ Public Class VendorFolderJobTests
         Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VENDOR WHERE TRADENAME IS NULL")))
     End Sub
 
-    ''' <summary>VF1: the printed Vendor Profile (Demographics tab) is read for the vendor with its physical address and status.</summary>
+    ''' <summary>VF1: the printed Vendor Profile (Demographics tab) is read for the vendor with its physical address, status and owner.</summary>
     <Fact>
     Public Sub AVendorsPrintedProfileHoldsItsAddressAndStatus()
         Dim profile As New VendorProfileListItem
@@ -46,6 +46,7 @@ Public Class VendorFolderJobTests
         Assert.Equal("Capital Pharmacy", profile.TradeName)
         Assert.Equal("3 State Street", profile.PhysicalAddress1)
         Assert.Equal("Enrolled", profile.VendorStatus)
+        Assert.Equal("Paul Pharma", profile.VendorOwnerListItems(0).OwnerName1)
     End Sub
 
     ''' <summary>The physical address a vendor's profile saves gives the vendor the PhysicalZipCode the rebate invoice reads (Fm3).</summary>
