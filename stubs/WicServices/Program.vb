@@ -70,6 +70,7 @@ Namespace Global.WicServicesStandIn
             WriteSessionSettings(sqlServer, s("Database"), s("Login"), s("Password"), server.Url)
             Console.WriteLine("WicServicesStandIn listening on " & server.Url & "; central database " & s("Database") & " on " & sqlServer)
             Console.Out.Flush()
+            MonthEndRunner.Start()
             server.Run()
             Return 0
         End Function
