@@ -166,7 +166,7 @@ Public Class DualEnrollment
             SqlText &= Qualifier & tempTable & ") M" & vbNewLine
             SqlText &= " WHERE NOT EXISTS (SELECT 1 FROM" & vbNewLine
             SqlText &= Qualifier & tempTable & " T" & vbNewLine
-            SqlText &= "WHERE T.StateWICID1 = StateWICID1)" & vbNewLine
+            SqlText &= "WHERE T.StateWICID1 = M.StateWICID1)" & vbNewLine
             DBHelper.ExecuteNonQuery(SqlText)
             DBHelper.CommitTrans()
         Catch ex As Exception

@@ -186,17 +186,13 @@ Partial Public Class ParticipantManager
     Public Function GetInvestigationResults(ByVal StateWicId As String) As InvestigationResultListItems
         Dim investigationResultListItems As New InvestigationResultListItems
         Try
-            Dim participationStatusCode As Integer
             Dim noParticipationMonths As Integer
 
             Dim filters As New Filters()
             filters.Add(New Filter("StateWicId1", OperatorType.Equal, StateWicId), ComparerType.[And])
-            ' Both locals are declared without a value, so they keep their default of 0 when
-            ' passed to these filters.
+            ' The local is declared without a value, so it keeps its default of 0 when passed
+            ' to this filter.
             filters.Add(New Filter("ParticipationCYM", TwelveMonths, noParticipationMonths), ComparerType.[And])
-            ' Rows are kept only when CymlLstReported is not equal to participationStatusCode,
-            ' which is 0.
-            filters.Add(New Filter("CymlLstReported", OperatorType.NotEqual, participationStatusCode), ComparerType.[And])
 
             DBHelper.Search(InvestigationResultListItemMapping.GetMappings, investigationResultListItems, filters)
             filters = Nothing

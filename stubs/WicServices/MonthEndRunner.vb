@@ -2,7 +2,8 @@
 ' ScheduleJobAdmin (039) schedules through 041 BatchProcessManager.SaveScheduledJobControl("MONTHEND", True, ...).
 ' Every 10 seconds, when the month end is scheduled and not already running, it runs the month-end classes of 041
 ' whose state business rule (053 BusinessRules.CanInclude...) is on and names the class, in the rules' order, logging
-' each step through the manager, then records the run's status and takes the month end off the schedule.
+' each step through the manager, then takes the month end off the schedule and records the run's status (the status
+' table keeps one row a process: the manager's DeleteScheduledJobStatus clears it, of every process, at the start).
 ' End of day and the other scheduled jobs are not run here.
 
 Imports System.Threading
@@ -44,6 +45,7 @@ Namespace Global.WicServicesStandIn
             Dim started As DateTime = manager.GetCurrentDBDateTime()
             Dim failed As Boolean = False
             manager.UpdateProcessStatus(ProcessId, False)
+            manager.DeleteScheduledJobStatus()
             manager.SaveBatchProcessLogMessage("Month End started.", ProcessId)
             Try
                 For Each [step] In Steps
@@ -58,9 +60,9 @@ Namespace Global.WicServicesStandIn
                     End Try
                 Next
             Finally
-                manager.SaveScheduledJobStatus(ProcessId, started, If(failed, 9, 0))
                 manager.SaveScheduledJobControl(ProcessId, False, False)
                 manager.UpdateProcessStatus(ProcessId, True)
+                manager.SaveScheduledJobStatus(ProcessId, started, If(failed, 9, 0))
                 manager.SaveBatchProcessLogMessage(If(failed, "Month End ended with errors.", "Month End completed."), ProcessId)
             End Try
         End Sub
