@@ -80,7 +80,8 @@ Public Class PotentialDuplicateParticipantsJobTests
 End Class
 
 ''' <summary>P13 Duplicate participant investigation results (062 frmInvestigationResults by WIC ID, frmInvestigationResult:
-''' SaveInvestigationCode) over the pairs the dual enrollment run records (DUPLICATEENROLLPARTICIPATION).</summary>
+''' SaveInvestigationCode) over the pairs the month end's dual enrollment run (041 DualEnrollment) records in
+''' DUPLICATEENROLLPARTICIPATION: one woman enrolled again at the North Clinic this month, both redeeming.</summary>
 Public Class InvestigationResultsJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
@@ -90,15 +91,24 @@ Public Class InvestigationResultsJobTests
     End Sub
 
     <Fact>
-    Public Sub APairEnrolledTwiceIsListedWithItsClinicAndTakesItsInvestigationCode()
-        For Each pair In {({"20000002", "202611"}), ({"20000003", "0"})}
-            Exec("INSERT INTO DUPLICATEENROLLPARTICIPATION (STATEWICID1, LASTNAME1, FIRSTNAME1, STATEWICID2, LASTNAME2, FIRSTNAME2, PARTICIPATIONCYM, PARTAGENCYID, PARTSERVICESITEID, PARTCYMLASTREPORTED) VALUES ('20000001', 'Lee', 'Ann', '{0}', 'Lee', 'Anne', 202611, '010', '011', {1})", pair)
+    Public Sub AWomanEnrolledInTwoClinicsIsListedUnderEitherWicIdAndTakesItsInvestigationCode()
+        Dim monthEnd As Date = New WIC.Utilities.SystemManager().GetProcessControlInformation().CurrentMonthEndDate
+        AddHousehold("10000001")
+        AddHousehold("10000002")
+        AddMember("20000001", "10000001", "Ann", New Date(1995, 4, 12), "P")
+        AddMember("20000002", "10000002", "Ann", New Date(1995, 4, 12), "P")
+        Exec("UPDATE MEMBER SET SERVICESITEID = '012', CREATEDTTM = '{0:yyyy-MM}-02' WHERE STATEWICID = '20000002'", monthEnd)
+        For Each wicId In {"20000001", "20000002"}
+            Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTEFFECTIVEDATE, CERTENDDATE) VALUES ({0}, '{1}', '2026-01-05', '2027-01-05')", CInt(wicId) Mod 100, wicId)
+            Exec("INSERT INTO CASELOADCOUNT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, AGENCYID, SERVICESITEID, RDMDTHISMONTH) VALUES ({0:yyyyMM}, '{1}', '0', '010', '01{2}', 'Y')", monthEnd, wicId, Right(wicId, 1))
         Next
-        Dim agent = Instance.ParticipantServicesAgent()
 
-        ' A pair whose participation was never reported (0) is left out.
+        Call New WIC.BatchProcess.DualEnrollment().StartProcess()
+
+        Dim agent = Instance.ParticipantServicesAgent()
         Dim listed = agent.GetInvestigationResults("20000001").Cast(Of WIC.Participant.InvestigationResultListItem)().Single()
         Assert.Equal({"20000002", "Central Agency", "Central Clinic"}, {listed.StateWicId2, listed.AgencyName, listed.ServiceSiteName})
+        Assert.Equal("20000001", agent.GetInvestigationResults("20000002").Cast(Of WIC.Participant.InvestigationResultListItem)().Single().StateWicId2)
         agent.SaveInvestigationCode("20000001", "20000002", "01")
         Dim investigated = agent.GetInvestigationResults("20000001").Cast(Of WIC.Participant.InvestigationResultListItem)().Single()
         Assert.Equal("01", investigated.InvestigationCode)
