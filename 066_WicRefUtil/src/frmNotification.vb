@@ -377,6 +377,14 @@ Public Class frmNotification
                 ' cell.
                 dr.Flag = "D"
                 dgvNotification.CurrentRow.Cells(COL_FLAG).Value = "D"
+                ' Mono refuses to hide the row at the currency manager's position whatever the current cell:
+                ' the position moves to the first row kept.
+                For Each kept As DataGridViewRow In dgvNotification.Rows
+                    If Not kept.IsNewRow AndAlso kept.Cells(COL_FLAG).Value.ToString <> "D" Then
+                        dgvNotification.BindingContext(dgvNotification.DataSource).Position = kept.Index
+                        Exit For
+                    End If
+                Next
                 'hide all rows that ar marked for delete
                 For Each row As DataGridViewRow In dgvNotification.Rows
                     If Not row.Cells(COL_ID).Value Is Nothing AndAlso row.Cells(COL_FLAG).Value.ToString = "D" Then

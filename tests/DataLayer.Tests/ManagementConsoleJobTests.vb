@@ -163,4 +163,31 @@ Public Class ManagementConsoleJobTests
         Assert.Equal("mail.state.example", saved.ServerName)
     End Sub
 
+    <Fact>
+    Public Sub ANotificationDeletedOfTwoIsHiddenAndSavedAway()
+        ' WicRefUtil's notification list (U6), online as the console: Delete on Bo's row, its question answered Yes; OK saves.
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO EBTNOTIFICATION (NOTIFICATIONID, FIRSTNAME, LASTNAME, EMAIL, ProcessType) VALUES (1, 'Ann', 'Lee', 'ann@example.org', 'EBT MAR'), (2, 'Bo', 'Diaz', 'bo@example.org', 'EBT MAR')")
+        Dim shown As New List(Of String)
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                        shown.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
+                                        box.DialogResult = DialogResult.Yes
+                                    Next
+                                End Sub
+        answer.Start()
+        Using form As New WicRefUtil.frmNotification()
+            form.Show()
+            Dim grid As DataGridView = CType(form.GetType().GetProperty("dgvNotification", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), DataGridView)
+            grid.CurrentCell = grid("Delete", 1)
+            form.GetType().GetMethod("DeleteCurrentRow", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)
+            Assert.Equal({True, False}, {grid.Rows(0).Visible, grid.Rows(1).Visible})
+            form.GetType().GetMethod("SaveChanges", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)
+        End Using
+        answer.Stop()
+        Assert.Equal({"Are you sure you want to delete the selected notification row?"}, shown)
+        Assert.Equal(1, CInt(mServices.NewCentralHelper().ExecuteScalar("SELECT COUNT(*) FROM EBTNOTIFICATION")))
+        Assert.Equal("Ann", mServices.NewCentralHelper().ExecuteScalar("SELECT FIRSTNAME FROM EBTNOTIFICATION"))
+    End Sub
+
 End Class
