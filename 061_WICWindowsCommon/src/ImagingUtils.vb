@@ -161,6 +161,9 @@ Public Class ImagingUtils
                     .FileName = strFilepath
                     .LoadUserProfile = True
                     .WorkingDirectory = System.IO.Path.GetDirectoryName(strFilepath)
+                    ' Under Mono (6.8) the shell execute of a file that is not a program ends in "Access denied"
+                    ' without running the desktop's opener, so the file is handed to xdg-open itself.
+                    If Type.GetType("Mono.Runtime") IsNot Nothing Then .FileName = "xdg-open" : .Arguments = """" & strFilepath & """" : .UseShellExecute = False
                 End With
                 p.Start()
             End Using

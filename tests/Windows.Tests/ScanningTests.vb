@@ -20,4 +20,25 @@ Public Class ScanningTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ViewDocumentOpensTheStoredDocumentWithTheDesktopsOpener()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Dim opened As String = IO.Path.Combine(dir, "opened")
+        IO.File.WriteAllText(IO.Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "cp ""$1"" " & opened & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(dir, "xdg-open")).WaitForExit()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+        Try
+            ImagingUtils.PreviewFile(Text.Encoding.ASCII.GetBytes("%PDF-1.4 lease"), ".pdf")
+            For i As Integer = 1 To 50
+                If IO.File.Exists(opened) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal("%PDF-1.4 lease", IO.File.ReadAllText(opened))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+    End Sub
+
 End Class
