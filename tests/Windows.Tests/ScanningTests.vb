@@ -38,6 +38,7 @@ Public Class ScanningTests
             Assert.Equal("%PDF-1.4 lease", IO.File.ReadAllText(opened))
         Finally
             Environment.SetEnvironmentVariable("PATH", path)
+            IO.Directory.Delete(dir, True)
         End Try
     End Sub
 
