@@ -8585,6 +8585,50 @@ CREATE TABLE HighRiskCriteriaVendorManualSet (
     PRIMARY KEY (HighRiskCriteriaID, VENDORID)
 );
 
+-- VendorInvestigation, VendorInvestigationDetails, VendorInvestigationReferrals: a compliance investigation of a vendor, keyed
+-- by its event's id, with the high-risk criteria it was opened on and where it was referred (059 VendorManager
+-- .SaveVendorInvestigation / GetVendorInvestigation, dsVendorInvestigationRecords).
+CREATE TABLE VendorInvestigation (
+    VendorInvestigationID int NOT NULL,
+    VendorID varchar(6) NULL,
+    DateInitiated datetime NULL,
+    AnalysisStart datetime NULL,
+    AnalysisEnd datetime NULL,
+    Description varchar(4000) NULL,
+    HighRiskScore decimal(18,4) NULL,
+    InvestigationStatus varchar(20) NULL,
+    ReferredOut varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (VendorInvestigationID)
+);
+
+CREATE TABLE VendorInvestigationDetails (
+    VendorInvestigationDetailsID int IDENTITY(1,1) NOT NULL,
+    VendorInvestigationID int NULL,
+    WasAssignedBy varchar(1) NULL,
+    HighRiskCriteriaID int NULL,
+    OtherDescription varchar(200) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (VendorInvestigationDetailsID)
+);
+
+CREATE TABLE VendorInvestigationReferrals (
+    VendorInvestigationReferralID int IDENTITY(1,1) NOT NULL,
+    VendorInvestigationID int NULL,
+    ReferredTo varchar(50) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (VendorInvestigationReferralID)
+);
+
 -- INTERVIEWEDREP: Mapping/InterviewedRepMapping.vb
 CREATE TABLE INTERVIEWEDREP (
     INTERVIEWEDREPID int NOT NULL,

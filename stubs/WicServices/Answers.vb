@@ -89,6 +89,9 @@ Namespace Global.WicServicesStandIn
         ''' as a DataSet's or a DataTable's XML (what FromObjectToXML writes the Dispatcher reads with FromXMLToObject).
         ''' </summary>
         Public Function FromText(ByVal text As String, ByVal type As Type) As Object
+            ' Where the manager takes an abstract type (059 SaveOccurence, an Occurence), the text is read as the type of
+            ' its assembly that its root element names (VendorEvent, FollowupActivity), as Translator writes it.
+            If type.IsAbstract AndAlso text <> "" Then type = type.Assembly.GetType(type.Namespace & "." & System.Xml.Linq.XElement.Parse(text).Name.LocalName, True)
             Dim value As Object = Activator.CreateInstance(type)
             If text = "" Then Return value
             If TypeOf value Is DataSet Then
