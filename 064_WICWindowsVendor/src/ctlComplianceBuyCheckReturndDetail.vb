@@ -956,7 +956,8 @@ Public Class ctlComplianceBuyCheckReturndDetail
             .HeaderText = ""
             .ValueType = GetType(Integer)
             .Name = "ColOriginalSanctionPoints"
-            .Width = 0
+            ' A width below the minimum is the minimum, as Windows Forms takes it (Mono refuses it).
+            .Width = .MinimumWidth
             .ReadOnly = True
             .Visible = False
         End With
@@ -967,7 +968,7 @@ Public Class ctlComplianceBuyCheckReturndDetail
             .DataPropertyName = "VIOLATIONTYPEID"
             .HeaderText = "VIOLATIONTYPEID"
             .Name = "ColViolationTypeId"
-            .Width = 0
+            .Width = .MinimumWidth
             .Visible = False
 
         End With
