@@ -2130,6 +2130,9 @@ INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, STATECD, ZIPCODE, COUNTYCD, LEGALMU
 -- CVB inventory).
 INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, SERIALNO, DELIVERYSYSTEMTYPE, ISSUEDCODE, CREATEUSERID, CREATEDTTM) VALUES (70001, '50000001', 'D', 'Y', 'setup', '2024-01-01');
 INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, SERIALNO, DELIVERYSYSTEMTYPE, ISSUEDCODE, CREATEUSERID, CREATEDTTM) VALUES (70002, '50000002', 'D', 'Y', 'setup', '2024-01-01');
+-- Benefits printed from here on take serial numbers of eight digits (GetNextSerialNumber), as the shipped ones and the
+-- bank's paid files have them: a compliance buy's returned benefit is looked up by its number padded to eight.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('FOODINSTRUMENTSERIALNO', 10000000);
 INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY) VALUES (70001, 201, 4), (70001, 202, 2), (70001, 204, 1100), (70002, 201, 3);
 INSERT INTO EbtAuthorizedUpc (UpcCd, StateCd, UpcDESCRIPTION, UnitOfMeasureCd, UpcPackageSizeUnits, Quantity, Allowable, StartDate, EndDate, PLUInd, DistributionItemID, ITEMPRICE) VALUES ('11110000201', 'ZZ', 'Dairy Farm whole milk, 1 gallon', 'GAL', 1, 1, 'Y', '2024-01-01', '2050-01-01', 'N', 201, 3.49);
 INSERT INTO EbtAuthorizedUpc (UpcCd, StateCd, UpcDESCRIPTION, UnitOfMeasureCd, UpcPackageSizeUnits, Quantity, Allowable, StartDate, EndDate, PLUInd, DistributionItemID, ITEMPRICE) VALUES ('11110000202', 'ZZ', 'Oat rings cereal, 12 oz', 'OZ', 12, 1, 'Y', '2024-01-01', '2050-01-01', 'N', 202, 2.99);

@@ -4070,7 +4070,9 @@ CREATE TABLE CERTCONTACT (
     PRIMARY KEY (CERTIFICATIONID)
 );
 
--- COMPLIANCEBUYFI: Mapping/BaseMappings.vb, 059_WICVendor/src/Mapping/ComplianceBuyListItemMapping.vb
+-- COMPLIANCEBUYFI: Mapping/BaseMappings.vb, 059_WICVendor/src/Mapping/ComplianceBuyListItemMapping.vb; a benefit printed for a
+-- compliance buy (050 ComplianceBuyFI.CreateInsert names no EducationalBuy) is not an educational buy's, 'N' (059 GetComplainceBuyFI
+-- reads 'id,EducationalBuy').
 CREATE TABLE COMPLIANCEBUYFI (
     COMPLIANCEBUYFIID int NOT NULL,
     COMPLIANCEBUYID int NULL,
@@ -4084,7 +4086,7 @@ CREATE TABLE COMPLIANCEBUYFI (
     CREATEDTTM datetime NULL,
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
-    EducationalBuy varchar(1) NULL,
+    EducationalBuy varchar(1) NULL DEFAULT 'N',
     PRIMARY KEY (COMPLIANCEBUYFIID)
 );
 
