@@ -18,7 +18,7 @@ Namespace Global.WicServicesStandIn
             "VendorServices.GetOwner", "VendorServices.GetOwners", "VendorServices.GetVendor",
             "VendorServices.GetVendorInfo", "VendorServices.SaveVendorInfo", "VendorServices.SaveCorporateParent",
             "VendorServices.SaveOwner", "VendorServices.SaveOwners", "VendorServices.ReassessPeerGroups",
-            "VendorServices.GetReturnedComplianceBuyChecksBySerialNo", "VendorServices.GetAllVendors_Report",
+            "VendorServices.GetAllVendors_Report",
             "VendorServices.ViolationIsAssigned",
             "SystemService.GetAddressesAndContactsDataSet", "SystemService.GetAddressesAndContactsDataSetByContactType",
             "SystemService.SaveAddressesAndContacts", "SystemService.LookupAddress", "SystemService.LookupContacts",
