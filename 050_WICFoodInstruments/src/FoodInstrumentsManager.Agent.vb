@@ -35,6 +35,8 @@ Partial Public Class FoodInstrumentsManager
                     For Each fi As FoodInstrument In fiSet.FoodInstruments
                         If fi.FoodinstrumentId = 0 Then fi.FoodinstrumentId = NextIssuanceKey("GetNextFoodInstrumentId", MachineParameter())
                         If String.IsNullOrEmpty(fi.SerialNo) Then fi.SerialNo = CStr(NextIssuanceKey("GetNextSerialNumber", MachineParameter()))
+                        ' Issued under the WIC program ("0", as the returned compliance buy and the bank's paid files look it up).
+                        If String.IsNullOrEmpty(fi.ProgramCode) Then fi.ProgramCode = "0"
                         fi.FoodinstrumentSetId = fiSet.FoodInstrumentSetID
                         StampIssuanceAudit(fi, userId, stamp)
                         DBHelper.ExecuteNonQuery(fi.CreateInsert(IsTempEBTSave))
