@@ -37,8 +37,9 @@ Namespace Global.WicServicesStandIn
         ''' next number of an EBT batch file that the EBT management window shows, the next id of a nutrition-assessment
         ''' question, answer, name or text that the interview package reads as a number, the id of a new online applicant
         ''' that Manage Web Access puts in its profile, the largest request the image and document windows size their files by,
-        ''' the id of a logo saved that the images and logos window keeps).</summary>
-        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo"}
+        ''' the id of a logo saved that the images and logos window keeps, a compliance buy benefit's id and educational buy
+        ''' flag that the returned benefit page splits at its comma).</summary>
+        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo", "VendorServices.GetComplainceBuyFI"}
 
         ''' <summary>The operation the calling thread answers ("Service.Operation").</summary>
         <ThreadStatic> Public Current As String

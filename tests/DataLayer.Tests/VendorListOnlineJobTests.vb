@@ -433,4 +433,28 @@ Public Class VendorListOnlineJobTests
         Assert.Matches("^P[0-9]{5}$", ServiceInstance.VendorServices().GetNextPVendorID())
     End Sub
 
+    ''' <summary>
+    ''' V9: a compliance buy's benefit returned (VendorFolder's Compliance Buy Returned) is found by its number as a
+    ''' compliance buy's and no educational buy's, and its results are recorded against the vendor.
+    ''' </summary>
+    <Fact>
+    Public Sub AReturnedComplianceBuyBenefitIsRecordedAgainstTheVendor()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, COMPLIANCEBUY, FIRSTUSEDATE) VALUES (9901, '00000009', 'Y', '2026-12-01')")
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, DELIVERYSYSTEMTYPE, SERIALNO) VALUES (9901, 9901, '0', 'C', '10009901')")
+        central.ExecuteNonQuery("INSERT INTO COMPLIANCEBUYFI (COMPLIANCEBUYFIID, COMPLIANCEBUYID, FoodInstrumentId, PROGRAMCODE, DeliverySystemType, SerialNo) VALUES (9901, 9901, 9901, '0', 'C', '10009901')")
+        Dim returned As New ReturnedComplianceBuyChecks()
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetReturnedComplianceBuyChecksBySerialNo(10009901), CType(returned, DRALENIA.BPDS.BusinessObjectCollection))
+        Assert.Equal("9901,N", ServiceInstance.VendorServices().GetComplainceBuyFI(10009901))
+        Assert.Equal(0, returned.Count)
+
+        Dim buy As New ReturnedComplianceBuy With {.VendorId = "101", .UpdateRecordCode = "N", .Violations = New Violations, .ReturnedComplianceBuyChecks = New ReturnedComplianceBuyChecks}
+        buy.ReturnedComplianceBuyChecks.Add(New ReturnedComplianceBuyCheck With {.VendorId = "101", .SerialNo = "10009901", .ProgramCode = "0", .DeliverySystemType = "C", .ReturnedStatusCode = "1", .UsedDate = #12/10/2026#, .BankDate = #12/12/2026#, .RedeemedAmount = 12.5D, .FromOutsideOfSystem = "N", .InvestigatorId = 1})
+        Dim xml As String = Nothing
+        Call New Translator().toXML(buy, xml)
+        ServiceInstance.VendorServices().SaveReturnedComplianceBuy(#12/15/2026#, 0, False, 0, 0, xml, False)
+
+        Assert.Equal(9901, CInt(central.ExecuteScalar("SELECT FOODINSTRUMENTID FROM RETURNEDCOMPLIANCEBUYFI WHERE SERIALNO = '10009901' AND VENDORID = '101'")))
+    End Sub
+
 End Class
