@@ -36,6 +36,12 @@ Public Class DataGridViewValueComboBoxCell
     End Function
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
+        ' A cell made before its column's data source was set offers the column's items, as Windows Forms gives the column's
+        ' data source to every cell it holds (Mono only to the cells made after).
+        Dim column As DataGridViewComboBoxColumn = TryCast(OwningColumn, DataGridViewComboBoxColumn)
+        If DataSource Is Nothing AndAlso column IsNot Nothing AndAlso column.DataSource IsNot Nothing Then
+            DataSource = column.DataSource : ValueMember = column.ValueMember : DisplayMember = column.DisplayMember
+        End If
         MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         If TypeOf DataGridView.EditingControl Is ComboBox Then DataGridView.EditingControl.Text = "" & initialFormattedValue
     End Sub
