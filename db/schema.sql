@@ -4070,7 +4070,9 @@ CREATE TABLE CERTCONTACT (
     PRIMARY KEY (CERTIFICATIONID)
 );
 
--- COMPLIANCEBUYFI: Mapping/BaseMappings.vb, 059_WICVendor/src/Mapping/ComplianceBuyListItemMapping.vb
+-- COMPLIANCEBUYFI: Mapping/BaseMappings.vb, 059_WICVendor/src/Mapping/ComplianceBuyListItemMapping.vb; a benefit printed for a
+-- compliance buy (050 ComplianceBuyFI.CreateInsert names no EducationalBuy) is not an educational buy's, 'N' (059 GetComplainceBuyFI
+-- reads 'id,EducationalBuy').
 CREATE TABLE COMPLIANCEBUYFI (
     COMPLIANCEBUYFIID int NOT NULL,
     COMPLIANCEBUYID int NULL,
@@ -4084,7 +4086,7 @@ CREATE TABLE COMPLIANCEBUYFI (
     CREATEDTTM datetime NULL,
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
-    EducationalBuy varchar(1) NULL,
+    EducationalBuy varchar(1) NULL DEFAULT 'N',
     PRIMARY KEY (COMPLIANCEBUYFIID)
 );
 
@@ -8583,6 +8585,50 @@ CREATE TABLE HighRiskCriteriaVendorManualSet (
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (HighRiskCriteriaID, VENDORID)
+);
+
+-- VendorInvestigation, VendorInvestigationDetails, VendorInvestigationReferrals: a compliance investigation of a vendor, keyed
+-- by its event's id, with the high-risk criteria it was opened on and where it was referred (059 VendorManager
+-- .SaveVendorInvestigation / GetVendorInvestigation, dsVendorInvestigationRecords).
+CREATE TABLE VendorInvestigation (
+    VendorInvestigationID int NOT NULL,
+    VendorID varchar(6) NULL,
+    DateInitiated datetime NULL,
+    AnalysisStart datetime NULL,
+    AnalysisEnd datetime NULL,
+    Description varchar(4000) NULL,
+    HighRiskScore decimal(18,4) NULL,
+    InvestigationStatus varchar(20) NULL,
+    ReferredOut varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (VendorInvestigationID)
+);
+
+CREATE TABLE VendorInvestigationDetails (
+    VendorInvestigationDetailsID int IDENTITY(1,1) NOT NULL,
+    VendorInvestigationID int NULL,
+    WasAssignedBy varchar(1) NULL,
+    HighRiskCriteriaID int NULL,
+    OtherDescription varchar(200) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (VendorInvestigationDetailsID)
+);
+
+CREATE TABLE VendorInvestigationReferrals (
+    VendorInvestigationReferralID int IDENTITY(1,1) NOT NULL,
+    VendorInvestigationID int NULL,
+    ReferredTo varchar(50) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDtTm datetime NULL,
+    PRIMARY KEY (VendorInvestigationReferralID)
 );
 
 -- INTERVIEWEDREP: Mapping/InterviewedRepMapping.vb

@@ -18,7 +18,7 @@ Namespace Global.WicServicesStandIn
             "VendorServices.GetOwner", "VendorServices.GetOwners", "VendorServices.GetVendor",
             "VendorServices.GetVendorInfo", "VendorServices.SaveVendorInfo", "VendorServices.SaveCorporateParent",
             "VendorServices.SaveOwner", "VendorServices.SaveOwners", "VendorServices.ReassessPeerGroups",
-            "VendorServices.GetReturnedComplianceBuyChecksBySerialNo", "VendorServices.GetAllVendors_Report",
+            "VendorServices.GetAllVendors_Report",
             "VendorServices.ViolationIsAssigned",
             "SystemService.GetAddressesAndContactsDataSet", "SystemService.GetAddressesAndContactsDataSetByContactType",
             "SystemService.SaveAddressesAndContacts", "SystemService.LookupAddress", "SystemService.LookupContacts",
@@ -37,8 +37,9 @@ Namespace Global.WicServicesStandIn
         ''' next number of an EBT batch file that the EBT management window shows, the next id of a nutrition-assessment
         ''' question, answer, name or text that the interview package reads as a number, the id of a new online applicant
         ''' that Manage Web Access puts in its profile, the largest request the image and document windows size their files by,
-        ''' the id of a logo saved that the images and logos window keeps).</summary>
-        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo"}
+        ''' the id of a logo saved that the images and logos window keeps, a compliance buy benefit's id and educational buy
+        ''' flag that the returned benefit page splits at its comma).</summary>
+        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo", "VendorServices.GetComplainceBuyFI"}
 
         ''' <summary>The operation the calling thread answers ("Service.Operation").</summary>
         <ThreadStatic> Public Current As String
@@ -89,6 +90,9 @@ Namespace Global.WicServicesStandIn
         ''' as a DataSet's or a DataTable's XML (what FromObjectToXML writes the Dispatcher reads with FromXMLToObject).
         ''' </summary>
         Public Function FromText(ByVal text As String, ByVal type As Type) As Object
+            ' Where the manager takes an abstract type (059 SaveOccurence, an Occurence), the text is read as the type of
+            ' its assembly that its root element names (VendorEvent, FollowupActivity), as Translator writes it.
+            If type.IsAbstract AndAlso text <> "" Then type = type.Assembly.GetType(type.Namespace & "." & System.Xml.Linq.XElement.Parse(text).Name.LocalName, True)
             Dim value As Object = Activator.CreateInstance(type)
             If text = "" Then Return value
             If TypeOf value Is DataSet Then
