@@ -16,15 +16,18 @@ Public Class FinancialReportJobTests
     End Sub
 
     ''' <summary>
-    ''' Fm4: the FNS-798 workbook (statement 11111's template) holds a month's direct-shipped outlays. The statement builds
+    ''' Fm4: the FNS-798 workbook (statement 11111's template) holds a month's direct-shipped outlays and the rebate invoiced
+    ''' on the shipped infant-formula agreement (its category the formula letter the workbook reads). The statement builds
     ''' its template and output folders on the domain's base folder, which in the program ends with a separator; the test
     ''' host's domain has none under Mono, so the test gives its domain the base folder the program has while it runs.
     ''' </summary>
     <Fact>
-    Public Sub TheFns798WorkbookHoldsTheMonthsDirectShippedOutlays()
+    Public Sub TheFns798WorkbookHoldsTheMonthsDirectShippedOutlaysAndFormulaRebates()
         Dim central = mServices.NewCentralHelper()
         central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, ISSUEDDATE, PARTICIPATIONDATE) VALUES (9801, '11/02/2026', '202611')")
         central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, DELIVERYSYSTEMTYPE, PROGRAMCODE, PAIDAMT, PAIDDATE) VALUES (98001, 9801, '9800001', 'S', '0', 123.45, '11/20/2026')")
+        central.ExecuteNonQuery("INSERT INTO REBATEINVOICE (INVOICEID, SUPPLIERID, INVOICEDT, REDEEMEDYR, REDEEMEDMO) VALUES (9801, 1, '11/30/2026', 2026, 11)")
+        central.ExecuteNonQuery("INSERT INTO REBATEINVOICEITEM (INVOICEID, INVOICESEQ, SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, ISSUEYR, ISSUEMO, REBATEPERUNIT, DISTRIBUTIONITEMID, UNITS) VALUES (9801, 1, 1, 1, 1, 2, 2026, 11, 4, 203, 17)")
         Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Output", "FinancialStatements")
         Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), New String() {})
         Dim setup As AppDomainSetup = If(Type.GetType("Mono.Runtime") Is Nothing, Nothing, CType(GetType(AppDomain).GetProperty("SetupInformationNoCopy", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(AppDomain.CurrentDomain), AppDomainSetup))
@@ -43,6 +46,8 @@ Public Class FinancialReportJobTests
         Dim workbook As String = IO.File.ReadAllText(IO.Directory.GetFiles(folder).Except(before).Single())
         Dim directShipped As String = workbook.Substring(workbook.IndexOf("Direct Shipped Items Worksheet"))
         Assert.Contains(">123.45<", directShipped)
+        Dim formula As String = workbook.Substring(workbook.IndexOf("Formula Rebate Worksheet"), workbook.IndexOf("Milk Rebate Worksheet") - workbook.IndexOf("Formula Rebate Worksheet"))
+        Assert.Contains(">68<", formula)
     End Sub
 
     ''' <summary>
