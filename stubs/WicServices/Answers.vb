@@ -37,8 +37,9 @@ Namespace Global.WicServicesStandIn
         ''' next number of an EBT batch file that the EBT management window shows, the next id of a nutrition-assessment
         ''' question, answer, name or text that the interview package reads as a number, the id of a new online applicant
         ''' that Manage Web Access puts in its profile, the largest request the image and document windows size their files by,
-        ''' the id of a logo saved that the images and logos window keeps).</summary>
-        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo"}
+        ''' the id of a logo saved that the images and logos window keeps, the highest priority of a WIC status that the prescreening
+        ''' shows and puts on the waiting list).</summary>
+        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo", "ParticipantServices.GetMaximumPriorityCode"}
 
         ''' <summary>The operation the calling thread answers ("Service.Operation").</summary>
         <ThreadStatic> Public Current As String
