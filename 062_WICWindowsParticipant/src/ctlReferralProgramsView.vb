@@ -140,10 +140,10 @@ Public Class ctlReferralProgramsView
                 ' An organization node carries only its own OrganizationId, so the program level
                 ' and ids come from its parent program node.
                 filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ProgramLevel", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.Parent.ProgramCode), DRALENIA.BPDS.DataAccess.ComparerType.None)
-                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("StateProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.Parent.StateProgramId), DRALENIA.BPDS.DataAccess.ComparerType.None)
-                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("AgencyProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.Parent.AgencyProgramId), DRALENIA.BPDS.DataAccess.ComparerType.None)
-                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ClinicProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.Parent.ClinicProgramId), DRALENIA.BPDS.DataAccess.ComparerType.None)
-                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("OrganizationId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.OrganizationId), DRALENIA.BPDS.DataAccess.ComparerType.None)
+                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("StateProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.Parent.StateProgramId), DRALENIA.BPDS.DataAccess.ComparerType.And)
+                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("AgencyProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.Parent.AgencyProgramId), DRALENIA.BPDS.DataAccess.ComparerType.And)
+                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ClinicProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.Parent.ClinicProgramId), DRALENIA.BPDS.DataAccess.ComparerType.And)
+                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("OrganizationId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.OrganizationId), DRALENIA.BPDS.DataAccess.ComparerType.And)
 
                 matches = CType(mReferralItems.Search(filters), WIC.Participant.ReferralItems)
                 RaiseEvent Program_Selected(matches(0))
@@ -152,9 +152,9 @@ Public Class ctlReferralProgramsView
                 Dim matches As WIC.Participant.ReferralItems
 
                 filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ProgramLevel", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.ProgramCode), DRALENIA.BPDS.DataAccess.ComparerType.None)
-                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("StateProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.StateProgramId), DRALENIA.BPDS.DataAccess.ComparerType.None)
-                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("AgencyProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.AgencyProgramId), DRALENIA.BPDS.DataAccess.ComparerType.None)
-                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ClinicProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.ClinicProgramId), DRALENIA.BPDS.DataAccess.ComparerType.None)
+                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("StateProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.StateProgramId), DRALENIA.BPDS.DataAccess.ComparerType.And)
+                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("AgencyProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.AgencyProgramId), DRALENIA.BPDS.DataAccess.ComparerType.And)
+                filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ClinicProgramId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, tvReferrals.SelectedNode.ClinicProgramId), DRALENIA.BPDS.DataAccess.ComparerType.And)
 
                 matches = CType(mReferralItems.Search(filters), WIC.Participant.ReferralItems)
                 RaiseEvent Program_Selected(matches(0))
