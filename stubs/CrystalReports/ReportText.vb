@@ -95,6 +95,8 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 Using font As New System.Drawing.Font("Courier New", 9)
                     AddHandler document.PrintPage,
                         Sub(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
+                            ' Mono's printer graphics takes a unit for a point, the bounds are in hundredths of an inch.
+                            If Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.ScaleTransform(0.72F, 0.72F)
                             Dim y As Single = e.MarginBounds.Top
                             Dim perLine As Integer = Math.Max(20, CInt(Math.Floor(e.MarginBounds.Width * 10 / e.Graphics.MeasureString(New String("M"c, 10), font).Width)))
                             Do While (rest IsNot Nothing OrElse lines.Count > 0) AndAlso y + font.GetHeight(e.Graphics) <= e.MarginBounds.Bottom

@@ -70,6 +70,8 @@ Namespace Microsoft.Office.Interop.Word
                 Using font As New Drawing.Font("Courier New", 10)
                     AddHandler document.PrintPage,
                         Sub(sender As Object, e As Drawing.Printing.PrintPageEventArgs)
+                            ' Mono's printer graphics takes a unit for a point, the bounds are in hundredths of an inch.
+                            If Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.ScaleTransform(0.72F, 0.72F)
                             Dim y As Single = e.MarginBounds.Top
                             Dim lines = pages(page)
                             Do While lines.Count > 0 AndAlso y + font.GetHeight(e.Graphics) <= e.MarginBounds.Bottom
