@@ -7385,13 +7385,13 @@ SELECT m.STATEWICID, m.HOUSEHOLDID, m.LASTNAME, m.FIRSTNAME, m.MIDDLEINITIAL, m.
 FROM MEMBER m JOIN CERTCONTACT c ON c.STATEWICID = m.STATEWICID JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
 LEFT JOIN WICSTATUS w ON w.WICSTATUS = c.CERTWICSTATUS;
 
--- V_PARTICIPANTSUMMARY_FOODINSTRUMENTS (a view in the product; a table here): Mapping/PrtFoodInstrumentListItemMapping.vb
-CREATE TABLE V_PARTICIPANTSUMMARY_FOODINSTRUMENTS (
-    STATEWICID varchar(8) NULL,
-    TotalFoodInstruments int NULL,
-    LastUseDate datetime NULL,
-    FirstUseDate datetime NULL
-);
+-- V_PARTICIPANTSUMMARY_FOODINSTRUMENTS: Mapping/PrtFoodInstrumentListItemMapping.vb (Print Participant Summary, by
+-- member and first-use dates). A view: each set of benefits issued to the member with its use dates and its count of
+-- food instruments.
+CREATE VIEW V_PARTICIPANTSUMMARY_FOODINSTRUMENTS AS
+SELECT s.STATEWICID, COUNT(f.FOODINSTRUMENTID) AS TotalFoodInstruments, s.LASTUSEDATE AS LastUseDate, s.FIRSTUSEDATE AS FirstUseDate
+FROM FOODINSTRUMENTSET s JOIN FOODINSTRUMENT f ON f.FOODINSTRUMENTSETID = s.FOODINSTRUMENTSETID
+GROUP BY s.FOODINSTRUMENTSETID, s.STATEWICID, s.LASTUSEDATE, s.FIRSTUSEDATE;
 
 -- V_PARTICIPANTSUMMARY_FOODPACKAGE: Mapping/PrtFoodPackageListItemMapping.vb (Print Participant Summary, by member and
 -- prescription dates). A view: each item of the member's food prescriptions with its food item's description and unit.
