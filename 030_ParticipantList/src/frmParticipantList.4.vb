@@ -591,12 +591,11 @@ Partial Public Class frmParticipantList
     End Sub
 
     ''' <summary>
-    ''' In CAS mode the outreach menu follows Not show, and in the other modes it follows show. With
-    ''' the calls made from SetMenusAndToolbar, it ends up hidden in every mode.
+    ''' The outreach menu follows show, so it is offered in CAS mode alone.
     ''' </summary>
     Private Sub ShowCasOptions(ByVal show As Boolean)
         If ApplicationMode = ApplicationModeType.CAS Then
-            Me.mnuLocalAgencyOutreach.Visible = Not show
+            Me.mnuLocalAgencyOutreach.Visible = show
         Else
             Me.mnuLocalAgencyOutreach.Visible = show
         End If
