@@ -20,8 +20,8 @@ Public Class OutreachAgencyMapping
 
             .TableName = "OUTREACHAGENCY"
 
-            ' Tagged RowVersion and given no ValueGenerator, unlike CountyCityZipId.
-            .Add(New FieldMapping("OutreachAgencyId", "OUTREACHAGENCYID", True, , DataType.Int32, , FieldMapping.FieldTypeEnum.RowVersion))
+            ' An identity column: the database numbers a new row.
+            .Add(New FieldMapping("OutreachAgencyId", "OUTREACHAGENCYID", True, , DataType.Int32, , FieldMapping.FieldTypeEnum.AutoIncrement))
             ' Size 3 matches AgencyId in the list view and GranteeClinicMapping.
             .Add(New FieldMapping("AgencyId", "AGENCYID", , , DataType.String, 3))
             .Add(New FieldMapping("OrganizationName", "ORGANIZATIONNAME", , , DataType.String, 30))
