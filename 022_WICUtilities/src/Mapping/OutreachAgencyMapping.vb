@@ -21,7 +21,7 @@ Public Class OutreachAgencyMapping
             .TableName = "OUTREACHAGENCY"
 
             ' An identity column: the database numbers a new row.
-            .Add(New FieldMapping("OutreachAgencyId", "OUTREACHAGENCYID", True, , DataType.Int32, , FieldMapping.FieldTypeEnum.AutoIncrement))
+            .Add(New FieldMapping("OutreachAgencyId", "OUTREACHAGENCYID", True, "Int32", DataType.Int32, , FieldMapping.FieldTypeEnum.AutoIncrement))
             ' Size 3 matches AgencyId in the list view and GranteeClinicMapping.
             .Add(New FieldMapping("AgencyId", "AGENCYID", , , DataType.String, 3))
             .Add(New FieldMapping("OrganizationName", "ORGANIZATIONNAME", , , DataType.String, 30))
