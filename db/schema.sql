@@ -7587,6 +7587,10 @@ LEFT JOIN AGENCYPROGRAM a ON a.AGENCYPROGRAMID = p.AGENCYPROGRAMID
 LEFT JOIN CLINICPROGRAMLOCATION l ON l.CLINICPROGRAMID = p.CLINICPROGRAMID
 LEFT JOIN CLINICPROGRAMORGANIZATION po ON po.CLINICPROGRAMID = p.CLINICPROGRAMID
 LEFT JOIN ORGANIZATION o ON o.ORGANIZATIONID = po.ORGANIZATIONID;
+-- An online clinic's local reference data (053 LocalReferenceData.UpdateLocalTable) copies the view's rows it fetched
+-- into the local database (delete, then insert each row): there the view already gives them from its program tables.
+CREATE TRIGGER V_REFERRAL_ITEMS_DELETE INSTEAD OF DELETE ON V_REFERRAL_ITEMS BEGIN SELECT 1; END;
+CREATE TRIGGER V_REFERRAL_ITEMS_INSERT INSTEAD OF INSERT ON V_REFERRAL_ITEMS BEGIN SELECT 1; END;
 
 -- V_REFERRAL_CONTACT_LISTITEMS: Mapping/Mappings.2.vb (the referrals of a participant that the certification review
 -- counts). In the product a view: each program a referral contact names (REFERRALCONTACTITEM) with the dates of its

@@ -598,11 +598,11 @@ Friend Module TSql
                                         Continue While
                                     End If
                                 Case "DELETE"
-                                    If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("FROM") AndAlso DeleteFromJoin(L, i, nx) Then
+                                    If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("FROM", "ON") AndAlso DeleteFromJoin(L, i, nx) Then
                                         i += 1
                                         Continue While
                                     End If
-                                    If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("FROM") Then L.Insert(nx, W("FROM "))
+                                    If nt IsNot Nothing AndAlso nt.IsName AndAlso Not nt.Isw("FROM", "ON") Then L.Insert(nx, W("FROM "))
                             End Select
                         End If
                         If isCreateTable AndAlso TextTypes.Contains(u) AndAlso pv >= 0 AndAlso L(pv).IsName Then
