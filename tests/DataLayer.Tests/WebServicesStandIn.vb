@@ -67,7 +67,8 @@ Public Class WebServicesStandIn
         ' The clients are made once a process; one made for another test class's stand-in is pointed at this one.
         For Each client As System.Web.Services.Protocols.SoapHttpClientProtocol In New System.Web.Services.Protocols.SoapHttpClientProtocol() {
                 WIC.ServiceAgents.ServiceInstance.VendorServices(), WIC.ServiceAgents.ServiceInstance.SecurityServices(), WIC.ServiceAgents.ServiceInstance.SystemServices(),
-                WIC.ServiceAgents.ServiceInstance.ParticipantServices(), WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices()}
+                WIC.ServiceAgents.ServiceInstance.ParticipantServices(), WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices(),
+                WIC.LocalCache.ServiceInstance.SystemServices(), WIC.LocalCache.ServiceInstance.ParticipantServices()}
             client.Url = Path.Combine(settings.WicServicesURL, Path.GetFileName(client.Url))
         Next
     End Sub
