@@ -317,8 +317,7 @@ Partial Public Class frmParticipantFolder
         miScanDocument.Enabled = flag                         ' Scan Document
         miWaitingList.Enabled = flag                          ' Waiting list quick edit
         tbbWaitingList.Enabled = flag                         ' Waiting list quick view
-        ' This item is always disabled, whatever flag is passed.
-        miWorkWithAnotherHouseholdMember.Enabled = False      ' Work with another household member
+        miWorkWithAnotherHouseholdMember.Enabled = flag       ' Work with another household member
 
     End Sub
 
