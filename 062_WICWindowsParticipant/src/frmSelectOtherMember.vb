@@ -221,7 +221,7 @@ Public Class frmSelectOtherMember
             'Fixes the Bug# 761
             rowItem = CType(dgMembers.CurrentCell.RowNumber, Int32)
             memberStateWicId = mHouseholdMemberItems.Item(rowItem).StateWicId
-            stateId = System.Diagnostics.Process.GetCurrentProcess().MainWindowTitle
+            stateId = If(Type.GetType("Mono.Runtime") Is Nothing, System.Diagnostics.Process.GetCurrentProcess().MainWindowTitle, Application.OpenForms(0).Text)
             clinicId = mHouseholdMemberItems.Item(rowItem).ClinicId
             agencyId = mHouseholdMemberItems.Item(rowItem).AgencyId
             ' The main window title must contain "ID:" followed by one separator character and the
@@ -347,7 +347,7 @@ Public Class frmSelectOtherMember
 
             memberStateWicId = mHouseholdMemberItems.Item(rowItem).StateWicId
 
-            stateId = Diagnostics.Process.GetCurrentProcess().MainWindowTitle
+            stateId = If(Type.GetType("Mono.Runtime") Is Nothing, Diagnostics.Process.GetCurrentProcess().MainWindowTitle, Application.OpenForms(0).Text)
 
             stateId = stateId.Substring(stateId.IndexOf("ID:") + 4, 8)
             applicationModeText = String.Empty
