@@ -1,6 +1,6 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.ParticipantServices: operations of the participant service that the manager of the agent's offline branch
-' (055 ParticipantManager) holds under another name, the program-in-use check of 007's programs window, and the
+' (055 ParticipantManager, BreastfeedingHistory) holds under another name, the program-in-use check of 007's programs window, and the
 ' waiting-list eligibility profiles the reference utility lists (066 frmMaintainWaitingListProfiles); the
 ' household's EBT account as the server keeps it with the EBT processor (062 frmEBTHouseholdDemo, F7): loaded from and
 ' saved to the processor (stand-in: EbtProcessor) through 055's EBTHouseholdAccount messages and 052's
@@ -129,6 +129,14 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function SaveProxyDOB(ByVal stateWicID As String, ByVal proxySeqNumber As String, ByVal dateOfBirth As Date, ByVal householdId As String) As String
             Call New WIC.Participant.EBTProxy(New WIC.Participant.dsEBTProxy()).SaveProxyDOB(stateWicID, proxySeqNumber, dateOfBirth, householdId)
+            Return String.Empty
+        End Function
+
+        ''' <summary>An infant's breastfeeding history rows (062 frmAddInfantInfo, F11), saved as the offline branch saves them (055 BreastfeedingHistory).</summary>
+        Public Function SaveBfHistoryEntries(ByVal bfHistoryEntryXml As String) As String
+            Dim data As New WIC.Participant.dsBFHistory()
+            data.ReadXml(New StringReader(bfHistoryEntryXml))
+            Call New WIC.Participant.BreastfeedingHistory(data).SaveBfHistoryEntries()
             Return String.Empty
         End Function
 
