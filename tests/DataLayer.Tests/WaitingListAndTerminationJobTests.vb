@@ -123,4 +123,22 @@ Public Class TerminationJobTests
         Assert.Equal(DateTime.MinValue, agent.GetCertification(1).TerminationDate)
         Assert.Equal(String.Empty, agent.GetCertification(1).TerminationReasonCode.Trim())
     End Sub
+
+    ''' <summary>
+    ''' F11 Generate Notice to PBF Mom (frmParticipantFolder.SetPbfMomMenuEnabledState): offered for a breastfeeding mother
+    ''' whose infants' highest breastfeeding amount is "5", the amount the infant page sets as the list's some breastfeeding.
+    ''' </summary>
+    <Fact>
+    Public Sub TheNoticeToTheMotherIsOfferedWhenHerInfantIsSomeBreastfed()
+        AddHousehold("10000071")
+        AddMember("20000071", "10000071", "Rosa", Today.AddYears(-30), "B")
+        Dim some As String = CStr(mServer.NewHelper().ExecuteScalar("SELECT EXTERNALID FROM REFERENCEDICTIONARY WHERE CATEGORY = 'BFAMOUNT' AND DESCRIPTION LIKE 'Some breastfeeding%'"))
+        Exec("INSERT INTO POSTPARTUM (POSTPARTUMID, STATEWICID, PREGNANCYID, ACTDELIVDATE) VALUES (71, '20000071', 0, '{0:yyyy-MM-dd}')", Today.AddMonths(-2))
+        Exec("INSERT INTO POSTPARTUMINFANT (POSTPARTUMID, INFANTNUMBER, GENDER, WEIGHTPOUNDS, EVERBREASTFED, CURRENTLYBREASTFED, AMOUNTBREASTFEEDING, STATEWICID) VALUES (71, 1, 'F', 7, 'Y', 'Y', '{0}', '20000072')", some)
+
+        Dim mother = Instance.ParticipantServicesAgent().GetParticipant("20000071")
+
+        Assert.Equal(WIC.Common.Enums.WicStatusCode.BreastFeeding, mother.Member.WicStatusCode)
+        Assert.Equal("5", mother.GetMaximumBreastfeedingAmountOfAllInfants())
+    End Sub
 End Class
