@@ -82,3 +82,27 @@ Public Class DirectShipmentRedemptionOnlineJobTests
         Assert.Equal("7.5 2026-12-10", CStr(mServices.NewCentralHelper().ExecuteScalar("SELECT PAIDAMT || ' ' || substr(PAIDDATE, 1, 10) FROM FOODINSTRUMENT WHERE FOODINSTRUMENTID = 70099")))
     End Sub
 End Class
+
+''' <summary>
+''' F5/F6 The benefit history of the online North Clinic (062 ctlFIHistory.BindItems): each set's batch issue detail,
+''' through the web services (FoodInstrumentServiceAgent.GetBatchIssueDetailByFISet).
+''' </summary>
+Public Class BenefitHistoryOnlineJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    <Fact>
+    Public Sub ASetInNoBatchHasAnEmptyDetailAndABatchedSetItsBatch()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO BatchIssueDetail (BatchIssueID, FoodInstrumentSetID) VALUES (7, 70098)")
+        Dim agent = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent()
+
+        Assert.Equal(0, agent.GetBatchIssueDetailByFISet(70011).BatchIssueID)
+        Assert.Equal(7, agent.GetBatchIssueDetailByFISet(70098).BatchIssueID)
+    End Sub
+End Class

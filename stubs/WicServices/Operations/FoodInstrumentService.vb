@@ -7,7 +7,9 @@
 ' FoodDistributionItemMapping reads with the food item its purchase size names (FOODITEMID, which the benefit set takes); the EBT categories and subcategories (064 frmEBTRedemption, the EBT transaction
 ' history, 066 frmCatSubcatMaint), as the agent's offline branch loads them (050 EbtCategories), and their save
 ' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read the saved data set back); the
-' food price multipliers' save (040 frmMaintainFoodPriceMultipliers); the national UPC file's import (066 frmUPCImport).
+' food price multipliers' save (040 frmMaintainFoodPriceMultipliers); the national UPC file's import (066 frmUPCImport);
+' a benefit set's batch issue detail (062 ctlFIHistory), the empty text for a set in no batch, which the agent reads as an
+' empty detail.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -62,6 +64,11 @@ Namespace Global.WicServicesStandIn.Operations
             Dim upcFile As New WIC.FoodInstruments.NationalUPCFile(data)
             upcFile.SaveNationalUPCData(appendUPCs)
             Return upcFile.DataSet.GetXml()
+        End Function
+
+        Public Function GetBatchIssueDetailByFISet(ByVal FoodInstrumentSetId As Integer) As String
+            Dim detail As WIC.FoodInstruments.BatchIssueDetail = New WIC.FoodInstruments.FoodInstrumentsManager().GetBatchIssueDetailByFISet(FoodInstrumentSetId)
+            Return If(detail Is Nothing, "", Answers.TranslatorXml(detail))
         End Function
 
         Private Shared Function AsText(ByVal mode As WIC.Common.Utilities.EBTBenefitMessageMode) As String
