@@ -150,4 +150,13 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({"20000047"}, children.Cast(Of ParticipantLinkItem)().Select(Function(c) c.StateWicId))
     End Sub
 
+    ''' <summary>F1 nutrition assessment: Add Contact (062 ctlInterviewAgencyTab) first asks whether she has a contact that day.</summary>
+    <Fact>
+    Public Sub ASecondNutritionAssessmentContactOnTheSameDayIsADuplicate()
+        Exec("INSERT INTO NutritionAssessmentContact (NutritionAssessmentContactID, StateWICID, ContactDate, RFAssigned) VALUES (901, 'W0000102', '" & Today.ToString("yyyy-MM-dd") & "', 'N')")
+
+        Assert.True(Instance.ParticipantServicesAgent().CheckForDuplicateNutritionAssessmentContact("W0000102", Today, 0))
+        Assert.False(Instance.ParticipantServicesAgent().CheckForDuplicateNutritionAssessmentContact("W0000102", Today, 901))
+    End Sub
+
 End Class
