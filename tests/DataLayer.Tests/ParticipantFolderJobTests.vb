@@ -159,4 +159,14 @@ Public Class ParticipantFolderJobTests
         Assert.False(Instance.ParticipantServicesAgent().CheckForDuplicateNutritionAssessmentContact("W0000102", Today, 901))
     End Sub
 
+    ''' <summary>F1 Print Participant Summary (011 frmPrintSummary): the period's nutrition education topics are printed.</summary>
+    <Fact>
+    Public Sub TheSummaryHoldsTheNutritionEducationTopicsOfThePeriod()
+        Exec("INSERT INTO EDUCATIONCONTACTITEM (STATEWICID, CONTACTDATE, CONTACTMETHOD, CONTACTTYPE, TOPICCD) VALUES ('W0000102', '2026-12-10', '1', '1', 1)")
+
+        Dim summary = Instance.ParticipantServicesAgent().GetParticipantSummaryInfo(#12/1/2026#, #12/31/2026#, "W0000102", Date.MinValue)
+
+        Assert.Equal({"Healthy eating"}, summary.PrtGeTopicListItems.Cast(Of PrtGeTopicListItem)().Select(Function(t) t.Description))
+    End Sub
+
 End Class
