@@ -150,4 +150,23 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({"20000047"}, children.Cast(Of ParticipantLinkItem)().Select(Function(c) c.StateWicId))
     End Sub
 
+    ''' <summary>F1 nutrition assessment: Add Contact (062 ctlInterviewAgencyTab) first asks whether she has a contact that day.</summary>
+    <Fact>
+    Public Sub ASecondNutritionAssessmentContactOnTheSameDayIsADuplicate()
+        Exec("INSERT INTO NutritionAssessmentContact (NutritionAssessmentContactID, StateWICID, ContactDate, RFAssigned) VALUES (901, 'W0000102', '" & Today.ToString("yyyy-MM-dd") & "', 'N')")
+
+        Assert.True(Instance.ParticipantServicesAgent().CheckForDuplicateNutritionAssessmentContact("W0000102", Today, 0))
+        Assert.False(Instance.ParticipantServicesAgent().CheckForDuplicateNutritionAssessmentContact("W0000102", Today, 901))
+    End Sub
+
+    ''' <summary>F1 Print Participant Summary (011 frmPrintSummary): the period's nutrition education topics are printed.</summary>
+    <Fact>
+    Public Sub TheSummaryHoldsTheNutritionEducationTopicsOfThePeriod()
+        Exec("INSERT INTO EDUCATIONCONTACTITEM (STATEWICID, CONTACTDATE, CONTACTMETHOD, CONTACTTYPE, TOPICCD) VALUES ('W0000102', '2026-12-10', '1', '1', 1)")
+
+        Dim summary = Instance.ParticipantServicesAgent().GetParticipantSummaryInfo(#12/1/2026#, #12/31/2026#, "W0000102", Date.MinValue)
+
+        Assert.Equal({"Healthy eating"}, summary.PrtGeTopicListItems.Cast(Of PrtGeTopicListItem)().Select(Function(t) t.Description))
+    End Sub
+
 End Class
