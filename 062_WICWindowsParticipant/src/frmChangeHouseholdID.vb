@@ -108,7 +108,7 @@ Public Class frmChangeHouseholdID
                     End If
                 Next
 
-                ' An empty phone leaves the label's earlier text in place.
+                lblTelephone1Val.Text = String.Empty
                 If .Telephone1 <> String.Empty Then
                     Dim telephone As String = .Telephone1
 

@@ -112,6 +112,16 @@ Public Class ChangeHouseholdIdJobTests
         Assert.Equal("010/012", member.AgencyId & "/" & member.ClinicId)
     End Sub
 
+    ''' <summary>The window shows the household's telephone, and none when it has none (not its designer's sample number).</summary>
+    <Fact>
+    Public Sub TheWindowShowsNoTelephoneForAHouseholdWithoutOne()
+        Using window As New WIC.Windows.Participant.frmChangeHouseholdID()
+            window.Household = New WIC.Participant.Household With {.HouseholdId = "10000003", .Address = "40 OAK AVENUE"}
+            window.Show()
+            Assert.Equal("", window.Controls.Find("lblTelephone1Val", True).Single().Text)
+        End Using
+    End Sub
+
 End Class
 
 ''' <summary>
