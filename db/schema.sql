@@ -5832,6 +5832,23 @@ CREATE TABLE EBTCARDACCTHISTORY (
     PRIMARY KEY (EBTCARDACCTHISTORYID, EBTCARDPANNBR, EBACCOUNTID)
 );
 
+-- EBTCardSignature: the signature a cardholder gives for an EBT card (055 EBTCardSignature, 062 frmEBTViewSignature).
+CREATE TABLE EBTCardSignature (
+    SignatureID int NOT NULL,
+    AgencyID varchar(3) NULL,
+    ServiceSiteID varchar(3) NULL,
+    StateWicID varchar(8) NULL,
+    ProxyID varchar(2) NULL,
+    PAN varchar(20) NULL,
+    ESignature text NULL,
+    FirstName varchar(50) NULL,
+    LastName varchar(50) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDate datetime NULL,
+    ModifyUserID varchar(20) NULL,
+    ModifyDate datetime NULL,
+    PRIMARY KEY (SignatureID)
+);
 -- EBTHOTCARD: Mapping/EBTHotCardMapping.vb
 CREATE TABLE EBTHOTCARD (
     EBTCARDPANNBR varchar(20) NOT NULL,

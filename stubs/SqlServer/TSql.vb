@@ -448,7 +448,7 @@ Friend Module TSql
                     Next
                     depth -= 1
                 Case TK.Str
-                    L(i) = New Tok(TK.Str, NormalizeDateLiteral(t.Text))
+                    If Not IsDateMadeText(L, PrevSig(L, i)) Then L(i) = New Tok(TK.Str, NormalizeDateLiteral(t.Text))
                     ' SQL Server compares strings as if the shorter were padded with blanks (SERIALNO = '30000421 '
                     ' finds 30000421): a literal compared by = or <> loses its trailing blanks (an all-blank one stays).
                     Dim pe As Integer = PrevSig(L, i)
@@ -1230,6 +1230,13 @@ Friend Module TSql
     Public Function NormalizeDateText(ByVal s As String) As String
         Dim q As String = NormalizeDateLiteral("'" & s & "'")
         Return q.Substring(1, q.Length - 2)
+    End Function
+
+    ''' <summary>A literal compared (=, <>) with a date made text (CONVERT(varchar(10), d, 101) = '12/16/2026') is compared as text.</summary>
+    Private Function IsDateMadeText(ByVal L As List(Of Tok), ByVal op As Integer) As Boolean
+        If op < 1 OrElse L(op).Kind <> TK.Op OrElse Not {"=", "<>", "!="}.Contains(L(op).Text) OrElse L(PrevSig(L, op)).Kind <> TK.RParen Then Return False
+        Dim f As Integer = OperandStart(L, PrevSig(L, op))
+        Return {"CONVERT", "TSQL_CONVERT"}.Contains(L(f).Up) AndAlso L(NextSig(L, NextSig(L, f))).Text.ToUpperInvariant().Contains("CHAR")
     End Function
 
     Private Function NormalizeDateLiteral(ByVal s As String) As String

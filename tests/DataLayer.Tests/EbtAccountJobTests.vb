@@ -50,6 +50,13 @@ Public Class EbtAccountJobTests
         Assert.Equal("1000 Account Setup", history(0).TransactionCode & " " & history(0).TransactionDescription)
     End Sub
 
+    ''' <summary>F7 View EBT Card History, View Signature (062 frmEBTViewSignature): the signature kept for the card on the day it was given.</summary>
+    <Fact>
+    Public Sub ACardsSignatureIsReadForItsDay()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO EBTCardSignature (SignatureID, StateWicID, PAN, ESignature, CreateDate) VALUES (1, '30000003', '6100430000000013', 'SIGDATA', GetDate())")
+        Assert.Equal("SIGDATA", WIC.ServiceAgents.ServiceInstance.ParticipantServices().GetEBTCardSignature("30000003", "6100 4300 0000 0013", Today.ToString("MM/dd/yyyy")))
+    End Sub
+
     ''' <summary>A history entry is shown at the time the processor logged it (HHmmssff).</summary>
     <Fact>
     Public Sub AHistoryEntryIsShownAtItsLoggedTime()

@@ -4,7 +4,7 @@
 ' waiting-list eligibility profiles the reference utility lists (066 frmMaintainWaitingListProfiles); the
 ' household's EBT account as the server keeps it with the EBT processor (062 frmEBTHouseholdDemo, F7): loaded from and
 ' saved to the processor (stand-in: EbtProcessor) through 055's EBTHouseholdAccount messages and 052's
-' QUALATIATransaction (and the cards' history, PIN and bad PIN count resets and the account's balance), the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
+' QUALATIATransaction (and the cards' history and signatures, PIN and bad PIN count resets and the account's balance), the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
 ' cardholders in EBTPROXYDATA (055 EBTProxy).
 
 Namespace Global.WicServicesStandIn.Operations
@@ -125,6 +125,11 @@ Namespace Global.WicServicesStandIn.Operations
                 DBHelper.DatabaseConnection.Close()
             End Try
             Return data
+        End Function
+
+        ''' <summary>The signature kept for a card on the day it was given (062 frmEBTViewSignature), as 055 EBTCardSignature reads it.</summary>
+        Public Function GetEBTCardSignature(ByVal stateWicID As String, ByVal PAN As String, ByVal createDate As String) As String
+            Return New WIC.Participant.EBTCardSignature().GetEBTCardSignature(stateWicID, PAN, createDate)
         End Function
 
         Public Function SaveProxyDOB(ByVal stateWicID As String, ByVal proxySeqNumber As String, ByVal dateOfBirth As Date, ByVal householdId As String) As String
