@@ -82,6 +82,16 @@ Public Class TerminationJobTests
         MyBase.New(server)
     End Sub
 
+    ''' <summary>F3/F11 a breastfeeding mother certified from her VOC document (062 frmVocCert), with no postpartum period yet
+    ''' (uspGetPostpartum finds none): certified, so the folder offers her termination.</summary>
+    <Fact>
+    Public Sub ABreastfeedingMotherWithNoPostpartumPeriodIsCertifiedFromHerVoc()
+        AddHousehold("10000012")
+        AddMember("20000012", "10000012", "Rosa", Today.AddYears(-30), "B")
+        Instance.ParticipantServicesAgent().CertifyFromVoc("20000012", "B", Today.AddMonths(6), "5", False, Nothing, Nothing, Today.AddDays(-21), 1, True)
+        Assert.Equal("B", CStr(mServer.NewHelper().ExecuteScalar("SELECT CERTWICSTATUS FROM CERTCONTACT WHERE STATEWICID = '20000012'")))
+    End Sub
+
     <Fact>
     Public Sub ATerminatedParticipantKeepsHerReasonUntilReinstated()
         AddHousehold("10000011")
