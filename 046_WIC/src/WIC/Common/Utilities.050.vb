@@ -9,7 +9,9 @@ Namespace WIC.Common
         ''' come back as themselves, any other code as Other, no pending row as NotPending (0, which
         ''' callers test with "&lt;&gt; 0"). Code 7 is the pending void that the void resolution
         ''' deletes. Issued is 2 (frmChecksIssuance). The names the participant folder locks by are
-        ''' given the value of the pending state they stand for.
+        ''' given the value of the pending state they stand for. A caller's mode has the value of the
+        ''' frmEBTIssuance.SetUp case that takes the data it supplies: aggregated rows (Issued,
+        ''' OnSiteIssuance, AddReplaceSet, IssueFullBenefits) or an IssuanceList (the others).
         ''' </summary>
         Public Enum EBTBenefitMessageMode
             None = 0
@@ -21,19 +23,19 @@ Namespace WIC.Common
             UpdateAccount = 6
             Void_Reissue = 7
             Other = 8
-            OnSiteIssuance = 9
-            IssueFullBenefits = 10
-            IssueFoodIssuanceItems = 11
-            AddReplaceSet = 12
+            OnSiteIssuance = ElectronicRedemptionOffset
+            IssueFullBenefits = ReceiptSubsequent
+            IssueFoodIssuanceItems = Subsequent
+            AddReplaceSet = ReceiptSubsequent
             Subsequent = 13
-            ReceiptSubsequent = 14
+            ReceiptSubsequent = Issued
             ElectronicRedemptionOffset = 15
             HouseholdMove = 16
             Offline = 17
             ComplianceBuy = 18
-            Replacement = 19
-            Re_Issuance = 20
-            FoodPrescriptionActivityAdjust = 21
+            Replacement = Subsequent
+            Re_Issuance = Subsequent
+            FoodPrescriptionActivityAdjust = Subsequent
 
             NotPending = None
             Void = Void_Reissue
