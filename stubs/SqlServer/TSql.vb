@@ -206,10 +206,14 @@ Friend Module TSql
         Return r
     End Function
 
+    ''' <summary>The tokens' text; a number run into a word (= 1where) is ended before the word, as SQL Server reads it.</summary>
     Public Function Join(ByVal L As IEnumerable(Of Tok)) As String
         Dim sb As New StringBuilder
+        Dim prev As Tok = Nothing
         For Each t In L
+            If prev IsNot Nothing AndAlso prev.Kind = TK.Num AndAlso t.Kind = TK.Word Then sb.Append(" "c)
             sb.Append(t.Text)
+            prev = t
         Next
         Return sb.ToString()
     End Function

@@ -7,7 +7,9 @@
 ' FoodDistributionItemMapping reads with the food item its purchase size names (FOODITEMID, which the benefit set takes); the EBT categories and subcategories (064 frmEBTRedemption, the EBT transaction
 ' history, 066 frmCatSubcatMaint), as the agent's offline branch loads them (050 EbtCategories), and their save
 ' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read the saved data set back); the
-' food price multipliers' save (040 frmMaintainFoodPriceMultipliers); the national UPC file's import (066 frmUPCImport).
+' food price multipliers' save (040 frmMaintainFoodPriceMultipliers); the national UPC file's import (066 frmUPCImport);
+' an EBT issuance's number, its pending log and its cross-reference update (009 EBTIssuanceSender), by 050 EBTIssuance
+' as the agent's offline branch calls it, the lists and data set read from the XML the agent sends.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -21,6 +23,18 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function EBTIssuanceIsHouseholdPendingByHHID(ByVal HHid As String) As String
             Return AsText(New WIC.FoodInstruments.EBTIssuance().IsHouseholdPendingByHHID(HHid))
         End Function
+
+        Public Function EBTIssuanceGetNewIssuanceID(ByVal FISetID As Integer, ByVal MachineName As String) As String
+            Return Answers.TranslatorXml(CStr(New WIC.FoodInstruments.EBTIssuance().GetNewIssuanceID(FISetID, MachineName)))
+        End Function
+
+        Public Sub EBTIssuanceLogAsEBTPending(ByVal ErrorCode As String, ByVal FIIssuanceListXML As WIC.FoodInstruments.FoodInstrumentIssuanceList, ByVal ebtIssXML As WIC.FoodInstruments.dsEBTIssuance)
+            Call New WIC.FoodInstruments.EBTIssuance().LogAsEBTPending(ErrorCode, FIIssuanceListXML, ebtIssXML)
+        End Sub
+
+        Public Sub EBTIssuanceUpdateEBTIssuanceCrossRef(ByVal FIIssuanceListXML As WIC.FoodInstruments.FoodInstrumentIssuanceList, ByVal ebtIssXML As WIC.FoodInstruments.dsEBTIssuance)
+            Call New WIC.FoodInstruments.EBTIssuance().UpdateEBTIssuanceCrossRef(FIIssuanceListXML, ebtIssXML)
+        End Sub
 
         Public Function GetActiveFoodDistributionItems() As DataTable
             Dim items As New DataTable("FOODDISTRIBUTIONITEM")

@@ -5,7 +5,8 @@
 ' household's EBT account as the server keeps it with the EBT processor (062 frmEBTHouseholdDemo, F7): loaded from and
 ' saved to the processor (stand-in: EbtProcessor) through 055's EBTHouseholdAccount messages and 052's
 ' QUALATIATransaction (and the cards' history, PIN and bad PIN count resets and the account's balance), the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
-' cardholders in EBTPROXYDATA (055 EBTProxy).
+' cardholders in EBTPROXYDATA (055 EBTProxy); an EBT issuance's benefit message (009 EBTIssuanceSender, F5), sent to the
+' processor by 055's ParticipantManager and answered as the reply's data set XML, which the sender reads.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -138,6 +139,10 @@ Namespace Global.WicServicesStandIn.Operations
             data.ReadXml(New StringReader(bfHistoryEntryXml))
             Call New WIC.Participant.BreastfeedingHistory(data).SaveBfHistoryEntries()
             Return String.Empty
+        End Function
+
+        Public Function SaveEBTBenefitMessage(ByVal actionCode As String, ByVal recipientNumber As String, ByVal startDate As String, ByVal expireDate As String, ByVal issuanceNumber As String, ByVal usrClinicId As String, ByVal numberOfRxItems As String, ByVal dsScriptItemsXML As String, ByVal computerName As String, ByVal agencyId As String, ByVal RecipClinicID As String) As String
+            Return New WIC.Participant.ParticipantManager().SaveEBTBenefitMessage(actionCode, recipientNumber, startDate, expireDate, issuanceNumber, usrClinicId, numberOfRxItems, dsScriptItemsXML, computerName, agencyId, RecipClinicID).DataSet.GetXml()
         End Function
 
         Private Shared Function ConnectionInfo() As Ralrivel.PrineTix.QUALATIAConnectionInfo
