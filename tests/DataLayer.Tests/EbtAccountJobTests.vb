@@ -1,7 +1,7 @@
 ''' <summary>
 ''' F7 EBT Household Demographics (062 frmEBTHouseholdDemo) of an EBT clinic's session, online: the household's account
 ''' with a card assigned is sent through the participant service to the EBT processor (the web services stand-in's
-''' /EBTProcessor) and loaded back from it.
+''' /EBTProcessor) and loaded back from it. F5 at the same clinic: the EBT issuance window as Issue Benefits opens it.
 ''' </summary>
 Public Class EbtAccountJobTests
     Implements IClassFixture(Of WebServicesStandIn)
@@ -58,6 +58,41 @@ Public Class EbtAccountJobTests
         history.TransactionTypes.DataSet.TransactionTypes.AddTransactionTypesRow("1000JPMTRANSACTIONTYPE", "1000", "JPMTRANSACTIONTYPE", "Account Setup")
         history.DeserializeTransactionResponse("<WIC_BEN_HIST_REPLY xmlns=""http://jpmc.com/cnws/schemas""><RETURN_CODE>0000</RETURN_CODE><HIST_ENTRY><LOG_TRAN_CODE>1000</LOG_TRAN_CODE><LOG_DATE>20261215</LOG_DATE><LOG_TIME>14050947</LOG_TIME><APPLIED_QUANTITY>0</APPLIED_QUANTITY></HIST_ENTRY></WIC_BEN_HIST_REPLY>")
         Assert.Equal(New Date(1, 1, 1, 14, 5, 9).ToLongTimeString(), history.HistoryDataset.TransactionHistory(0).TransactionTime)
+    End Sub
+
+    ''' <summary>
+    ''' F5 at the EBT-only North Clinic: frmChecksIssuance opens the EBT issuance window in its Issued mode with the
+    ''' household's aggregated benefits, which the window takes as they are and can send (no "Missing Issuance Data").
+    ''' </summary>
+    <Fact>
+    Public Sub TheIssuanceWindowOpenedAsIssuedTakesTheAggregatedBenefitsAndCanSend()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("UPDATE EBTCONNECTIONINFO SET VALUE = '" & mServices.Url & "EBTProcessor' WHERE NAME = 'SOAPURI'")
+        Dim firstOfMonth As New Date(Today.Year, Today.Month, 1)
+        central.ExecuteNonQuery("INSERT INTO HOUSEHOLD (HOUSEHOLDID, MAILADDRESS, MAILCITY, MAILSTATE, MAILZIP, TELEPHONE1, HOUSEHOLDSIZE, CREATEUSERID, CREATEDTTM) VALUES ('30000003', '5 Elm Street', 'Capital City', 'ZZ', '99002', '5555550123', 1, 'setup', '2026-01-05')")
+        central.ExecuteNonQuery(String.Format("INSERT INTO MEMBER (STATEWICID, USERID, HOUSEHOLDID, AGENCYID, SERVICESITEID, APPLICATIONDATE, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER, RACEETHNICITY, WICSTATUS, TERMINATED, HIGHRISK, MEDICAID, ISSUANCEFREQUENCY, SSN, EXTERNALID, MEDICALHOMEID, FOLLOWUPTOPIC, CERTIFICATIONID, PENDINGCERTIFICATIONID, FIXEDLOCATIONID, MedicalClinicID, MedicalProviderID, VALIDCERTIFICATION, CERTIFICATIONDUEDATE, IDENTIFICATIONPROOF, RESIDENCYPROOF, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES ('30000031', 'clinic1', '30000003', '010', '012', '2026-01-05', 'Hale', 'Nora', '', '1996-04-10', 'F', '1', 'P', 'N', 'N', 'N', '1', '', '', 0, 0, 31, 0, 0, 0, 0, 'Y', '{0:yyyy-MM-dd}', '1', '1', 'setup', '2026-01-05', 'N')", firstOfMonth.AddMonths(6).AddDays(-1)))
+        central.ExecuteNonQuery("INSERT INTO MEMBEROTHINFO (STATEWICID, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ('30000031', 'N', 'setup', '2026-01-05')")
+        central.ExecuteNonQuery(String.Format("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, PREGNANCYID, AGENCYID, SERVICESITEID, CERTWICSTATUS, PHYSICALLYPRESENT, HIGHRISK, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (31, '30000031', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '1', 31, '010', '012', 'P', 'Y', 'N', 'setup', '{0:yyyy-MM-dd}', 'N')", firstOfMonth, firstOfMonth.AddMonths(6).AddDays(-1)))
+        central.ExecuteNonQuery(String.Format("INSERT INTO PREGNANCY (PREGNANCYID, STATEWICID, PREGRCDDATE, INFODATE, LMPSTART, EXPDELIVDATE, EXPECTMULTIPLEBIRTHS, BFAMTDURINGPREG, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (31, '30000031', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '{2:yyyy-MM-dd}', 'N', '4', 'setup', '{0:yyyy-MM-dd}', 'N')", firstOfMonth, Today.AddMonths(-4), Today.AddMonths(5)))
+        central.ExecuteNonQuery(String.Format("INSERT INTO FOODPRESCRIPTION (STATEWICID, PRESCRIPTIONDATE, WICSTATUS, FOODPRESCRIPTIONTYPEID, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ('30000031', '{0:yyyy-MM-dd}', 'P', 1, 'N', 'setup', '{0:yyyy-MM-dd}')", firstOfMonth))
+        central.ExecuteNonQuery(String.Format("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('30000031', '{0:yyyy-MM-dd}', 101, 4, 'setup', '{0:yyyy-MM-dd}')", firstOfMonth))
+        CType(Threading.Thread.CurrentPrincipal, WIC.Security.IStaffMember).SetLocation(New WIC.Security.Location With {.AgencyId = "010", .ClinicId = "012"})
+
+        ' As frmChecksIssuance issues the household's benefits at the clinic and opens the EBT window.
+        Dim process As New WIC.Windows.FoodInstruments.CheckProcess("012", "010")
+        process.ServiceSite = New WIC.Utilities.ServiceSite With {.AgencyId = "010", .ServiceSiteId = "012"}
+        process.IssuanceType = WIC.Windows.FoodInstruments.CheckProcess.IssuanceTypeEnum.EBT
+        Dim issued = process.DistributeFoodInstrumentsForHousehold(process.DetermineBenefits(process.GetQualifiedMembers(process.GetMembersInfos("30000003"), False, False), DateTime.MinValue, False, False), False)
+        Using window As New WIC.Windows.FoodInstruments.frmEBTIssuance
+            window.EBTIssuanceMode = WIC.Common.Utilities.EBTBenefitMessageMode.Issued
+            window.OrginalFIIssuanceList = issued
+            window.AggregatedFIIssuanceList = process.AggregateMilkToGallons(issued)
+            window.EBTIssuance = New WIC.FoodInstruments.EBTIssuance(process.ConvertFIIssuanceListToEBTIssuanceAggregatedTable(window.AggregatedFIIssuanceList))
+            Dim aggregated = window.AggregatedFIIssuanceList
+            window.SetUp()
+            Assert.Same(aggregated, window.AggregatedFIIssuanceList)
+            Assert.True(window.Controls.Find("btnSend", True).Single().Enabled)
+        End Using
     End Sub
 
 End Class
