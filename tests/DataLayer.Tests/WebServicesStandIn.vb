@@ -64,11 +64,11 @@ Public Class WebServicesStandIn
         WIC.ServiceAgents.ServiceInstance.ResetSecurityCredentials()
         ' A security agent made by a login of another test class keeps that class's own client and address: it goes.
         WIC.ServiceAgents.Instance.ClearSecurityServiceAgent()
-        ' The clients are made once a process; one made for another test class's stand-in is pointed at this one.
-        For Each client As System.Web.Services.Protocols.SoapHttpClientProtocol In New System.Web.Services.Protocols.SoapHttpClientProtocol() {
-                WIC.ServiceAgents.ServiceInstance.VendorServices(), WIC.ServiceAgents.ServiceInstance.SecurityServices(), WIC.ServiceAgents.ServiceInstance.SystemServices(),
-                WIC.ServiceAgents.ServiceInstance.ParticipantServices(), WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices(),
-                WIC.LocalCache.ServiceInstance.SystemServices(), WIC.LocalCache.ServiceInstance.ParticipantServices()}
+        ' The clients are made once a process; each one (the agents' and the local cache's) made for another test class's
+        ' stand-in is pointed at this one.
+        For Each make In GetType(WIC.ServiceAgents.ServiceInstance).GetMethods().Concat(GetType(WIC.LocalCache.ServiceInstance).GetMethods()).Where(
+                Function(m) m.IsStatic AndAlso m.GetParameters().Length = 0 AndAlso GetType(System.Web.Services.Protocols.SoapHttpClientProtocol).IsAssignableFrom(m.ReturnType))
+            Dim client = CType(make.Invoke(Nothing, Nothing), System.Web.Services.Protocols.SoapHttpClientProtocol)
             client.Url = Path.Combine(settings.WicServicesURL, Path.GetFileName(client.Url))
         Next
     End Sub
