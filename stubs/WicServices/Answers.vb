@@ -39,8 +39,8 @@ Namespace Global.WicServicesStandIn
         ''' that Manage Web Access puts in its profile, the largest request the image and document windows size their files by,
         ''' the id of a logo saved that the images and logos window keeps, a compliance buy benefit's id and educational buy
         ''' flag that the returned benefit page splits at its comma, the highest priority of a WIC status that the prescreening
-        ''' shows and puts on the waiting list).</summary>
-        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo", "VendorServices.GetComplainceBuyFI", "ParticipantServices.GetMaximumPriorityCode"}
+        ''' shows and puts on the waiting list, the nutrition-assessment contact flags the agent reads as a Boolean).</summary>
+        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo", "VendorServices.GetComplainceBuyFI", "ParticipantServices.GetMaximumPriorityCode", "ParticipantServices.CheckForDuplicateNutritionAssessmentContact", "ParticipantServices.GetNutritionAssessmentExists", "ParticipantServices.GetNutritionAssessmentHasRiskFactors"}
 
         ''' <summary>The operation the calling thread answers ("Service.Operation").</summary>
         <ThreadStatic> Public Current As String
