@@ -159,6 +159,25 @@ Public Class ParticipantFolderJobTests
         Assert.False(Instance.ParticipantServicesAgent().CheckForDuplicateNutritionAssessmentContact("W0000102", Today, 901))
     End Sub
 
+    ''' <summary>F1 Nutrition Assessment tab (062 frmInterviewAgencyContact Finish, ctlInterviewAgencyTab): a contact saved with
+    ''' its answer is read back with her contacts and shown in its summary.</summary>
+    <Fact>
+    Public Sub ANutritionAssessmentContactSavedIsReadBackAndSummarised()
+        Exec("INSERT INTO InterviewText (InterviewTextID, Description) VALUES (9101, 'Do you eat fruit every day?')")
+        Exec("INSERT INTO InterviewText (InterviewTextID, Description) VALUES (9102, 'Yes')")
+        Exec("INSERT INTO InterviewQuestion (InterviewID, InterviewQuestionID, InterviewTextID, SortValue) VALUES (91, 9101, 9101, 1)")
+        Exec("INSERT INTO InterviewAnswer (InterviewID, InterviewQuestionID, InterviewAnswerID, InterviewTextID) VALUES (91, 9101, 9102, 9102)")
+        Dim package As New NutritionAssessmentContactPackage With {.ContactItems = New NutritionAssessmentContactItems, .RiskFactors = New NutritionAssessmentContactItemRiskFactors, .Comments = New InterviewComments, .ShortAnswers = New InterviewShortAnswers}
+        package.Contact = New NutritionAssessmentContact With {.NutritionAssessmentContactID = package.GetNextValue(GetType(NutritionAssessmentContact).Name), .StateWICID = "W0000101", .ContactDate = Today, .CertStartDate = Today, .RFAssigned = "N"}
+        package.ContactItems.Add(New NutritionAssessmentContactItem With {.NutritionAssessmentContactItemID = package.GetNextValue(GetType(NutritionAssessmentContactItem).Name), .NutritionAssessmentContactID = package.Contact.NutritionAssessmentContactID, .InterviewID = 91, .InterviewQuestionID = 9101, .InterviewAnswerID = 9102})
+
+        Instance.ParticipantServicesAgent().SaveNutritionAssessmentContact(package, "clinic1")
+
+        Assert.Equal(1, Instance.ParticipantServicesAgent().GetNutritionAssessmentContacts("W0000101", Nothing, Today).Contacts.Count)
+        Dim summary As DataTable = Instance.ParticipantServicesAgent().GetNutritionAssessmentQuickView("W0000101", Nothing, Today).Tables(0)
+        Assert.Equal({"Q: Do you eat fruit every day?", "A: Yes"}, summary.Rows.Cast(Of DataRow)().Select(Function(r) r("DisplayType") & ": " & r("Description")))
+    End Sub
+
     ''' <summary>F1 Print Participant Summary (011 frmPrintSummary): the period's nutrition education topics are printed.</summary>
     <Fact>
     Public Sub TheSummaryHoldsTheNutritionEducationTopicsOfThePeriod()
