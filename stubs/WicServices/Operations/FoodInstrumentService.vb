@@ -11,7 +11,6 @@
 ' a benefit set's batch issue detail (062 ctlFIHistory), the empty text for a set in no batch, which the agent reads as an
 ' empty detail; an EBT issuance's number, its pending log and its cross-reference update (009 EBTIssuanceSender), by 050 EBTIssuance
 ' as the agent's offline branch calls it, the lists and data set read from the XML the agent sends.
->>>>>>> h43
 
 Namespace Global.WicServicesStandIn.Operations
 
