@@ -1390,6 +1390,26 @@ INSERT INTO EVENT (EVENTID, VENDORID, UPDATERECORD, DESCRIPTION, STARTDATE, TYPE
 INSERT INTO EVENT (EVENTID, VENDORID, UPDATERECORD, DESCRIPTION, STARTDATE, TYPE, SANCTIONPOINTS, USERID, ACTIONDATE) VALUES (2, '102', 'N', 'Applicant', '2023-12-01', 1, 0, 'clinic1', '2023-12-01');
 INSERT INTO EVENT (EVENTID, VENDORID, UPDATERECORD, DESCRIPTION, STARTDATE, TYPE, SANCTIONPOINTS, USERID, ACTIONDATE) VALUES (3, '103', 'N', 'Applicant', '2023-12-01', 1, 0, 'clinic1', '2023-12-01');
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('EventFollowUp', 3);
+-- VF3, VF4 what programs outside this tree leave in the central database for the shipped vendors. The vendors' online
+-- price survey (a web application): two price lists each of Corner Grocery and Capital Pharmacy (peer group 2), of the
+-- first of the month two and eight months before the database's making, with their survey prices of the milk, cereal
+-- and formula items; the newer list's prices are the current ones (036 ctlFoodPricing lists a vendor's lists by date).
+INSERT INTO VENDORPRICELIST (VENDORID, PRICELISTDATE, USERID, CREATEUSERID, CREATEDTTM)
+SELECT v, strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', m || ' months'), 'clinic1', 'clinic1', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', m || ' months')
+FROM (SELECT '101' AS v UNION ALL SELECT '103'), (SELECT '-2' AS m UNION ALL SELECT '-8');
+INSERT INTO VENDORPRICE (VENDORID, PRICELISTDATE, DISTRIBUTIONITEMID, VENDORPRICE, INCLUDEINAVG, CURRENTPRICE, CREATEUSERID, CREATEDTTM)
+SELECT v, strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', m || ' months'), item, price, 'Y', cur, 'clinic1', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', m || ' months')
+FROM (SELECT '101' AS v, '-2' AS m, 201 AS item, 3.59 AS price, 'Y' AS cur UNION ALL SELECT '101', '-2', 202, 3.19, 'Y' UNION ALL SELECT '101', '-2', 203, 16.49, 'Y'
+    UNION ALL SELECT '101', '-8', 201, 3.39, 'N' UNION ALL SELECT '101', '-8', 202, 2.99, 'N' UNION ALL SELECT '101', '-8', 203, 15.99, 'N'
+    UNION ALL SELECT '103', '-2', 201, 3.89, 'Y' UNION ALL SELECT '103', '-2', 202, 3.49, 'Y' UNION ALL SELECT '103', '-2', 203, 15.79, 'Y'
+    UNION ALL SELECT '103', '-8', 201, 3.69, 'N' UNION ALL SELECT '103', '-8', 202, 3.29, 'N' UNION ALL SELECT '103', '-8', 203, 15.49, 'N');
+-- The state's batch: each vendor's benefits redeemed a month (count and amount), the month of the database's making so
+-- far and the fourteen before it, so the current and the last fiscal year (October to September) hold months (036
+-- ctlRedemption lists and prints a fiscal year's months).
+INSERT INTO REDEMPTIONHISTORY (VENDORID, MONTHOFREDEMPTION, NUMFIREDEEMED, AMOUNTOFFIREDEEMED, UPDATERECORD, CREATEUSERID, CREATEDTTM)
+WITH RECURSIVE m(n) AS (SELECT 0 UNION ALL SELECT n + 1 FROM m WHERE n < 14)
+SELECT v.id, strftime('%Y%m', 'now', 'start of month', '-' || n || ' months'), v.base + (n * 7) % 13, round((v.base + (n * 7) % 13) * v.average, 2), 'N', 'BATCHUSER', strftime('%Y-%m-%d 00:00:00.000', 'now')
+FROM m, (SELECT '101' AS id, 40 AS base, 31.5 AS average UNION ALL SELECT '102', 85, 34.25 UNION ALL SELECT '103', 12, 58.4) v;
 
 -- MONITORRESOURCE (and its types, dictionary MONITORRESOURCETYPE): the staff who make vendors' monitoring visits (040
 -- Manage Monitoring Visits, 064 Schedule Monitoring Visit, through uspSecurityGetMonitorResources).
@@ -2183,6 +2203,35 @@ INSERT INTO REBATESCHEDULE (AGREEMENTID, SUPPLIERID, SCHEDULEID, ADJEFFECTIVEDT)
 INSERT INTO REBATEAGREEMENTITEM (SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, REBATEPERUNIT, CREATEUSERID, CREATEDTTM) VALUES (1, 1, 1, 2, 4, 'setup', '2024-01-01');
 INSERT INTO REBATEAGREEMENTITEMRX (SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, DISTRIBUTIONITEMID, CREATEUSERID, CREATEDTTM) VALUES (1, 1, 1, 2, 203, 'setup', '2024-01-01');
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('REBATEAGREEMENT', 1), ('REBATEMFCTRPRODUCT', 2);
+
+-- V8, V10 the EBT processor's redemptions of the shipped milk and cereal UPCs at the three vendors, as its daily files
+-- leave them (052 QUALATIARedeemedBenefitsImport: purchase '305', the retailer number padded to seven, the card, the
+-- business day and the file's name; the issuances are not in this database, so no food instrument: 0): one purchase of
+-- each UPC a vendor every 12 days, 5 to 70 days before the database's making (040 Manage UPC MAR's Recalculate works the
+-- MARs out from the last 90 days, EBT Redemption Data lists them by business day). The UPCs carry the EBT category and
+-- subcategory of their item, as the approved product list gives them (the MAR is worked out for such UPCs only).
+UPDATE EbtAuthorizedUpc SET FOODCATEGORYCD = '01', FOODSUBCATEGORYCD = '000' WHERE UpcCd = '11110000201';
+UPDATE EbtAuthorizedUpc SET FOODCATEGORYCD = '02', FOODSUBCATEGORYCD = '000' WHERE UpcCd = '11110000202';
+INSERT INTO FOODINSTRUMENTITEMREDEEMED (REDEEMEDITEMID, FOODINSTRUMENTID, DISTRIBUTIONITEMID, REDEEMEDQUANTITY, UPCCD, UPCPACKAGESIZEUNITS, CARDNUMBER, PURCHASEDATE, PAIDAMOUNT, CLAIMAMOUNT, TRANSACTIONCODE, VENDORID, FOODCATEGORYCD, FOODSUBCATEGORYCD, BusinessDay, FILENAME, CREATEUSERID, CREATEDTTM)
+WITH RECURSIVE d(n) AS (SELECT 0 UNION ALL SELECT n + 1 FROM d WHERE n < 5)
+SELECT 80001 + v.k * 12 + u.k * 6 + n, 0, u.item, 1, u.upc, 1, printf('600900000000%04d', v.k * 10 + n),
+    strftime('%Y-%m-%d %H:%M:%S.000', 'now', 'start of day', '-' || (5 + 12 * n + 2 * v.k + u.k) || ' days', '+' || (9 + n) || ' hours'),
+    u.price + v.k * 0.10 + ((n * 3 + v.k) % 5) * 0.10 - CASE WHEN (n + v.k) % 4 = 3 THEN 0.20 ELSE 0 END, u.price + v.k * 0.10 + ((n * 3 + v.k) % 5) * 0.10,
+    '305', '0000' || v.id, u.cat, '000', strftime('%Y-%m-%d 00:00:00.000', 'now', '-' || (5 + 12 * n + 2 * v.k + u.k) || ' days'),
+    'WICREDEEM' || strftime('%Y%m%d', 'now', '-' || (5 + 12 * n + 2 * v.k + u.k) || ' days') || '.txt', 'BATCHUSER', strftime('%Y-%m-%d 00:00:00.000', 'now')
+FROM d, (SELECT 0 AS k, '101' AS id UNION ALL SELECT 1, '102' UNION ALL SELECT 2, '103') v,
+    (SELECT 0 AS k, '11110000201' AS upc, 201 AS item, '01' AS cat, 3.29 AS price UNION ALL SELECT 1, '11110000202', 202, '02', 2.89) u;
+-- A direct-distribution checkout's redeemed item (GetNextFoodInstrumentRedeemeditemid) takes a key after them.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('FOODINSTRUMENTREDEEMEDITEM', 80036);
+-- P11 the items the North Clinic handed out against EBT issuances, as the EBT processor's files bring them (009
+-- frmEBTViewServiceSiteRedemptions at the North Clinic lists them, online from the central database): formula and milk
+-- to Ana Rivera and Lee Moss, 3, 10, 24 and 45 days before the database's making.
+INSERT INTO ServiceSiteRedemptionLog (Id, StateWicId, DistributionItemId, FoodItemId, FoodItemCategory, FoodItemSubcategory, Description, Quantity, ClaimAmount, PaidAmount, TransactionTypeId, Note, AgencyId, ServiceSiteId, IssuanceNumber, CreateUserId, CreateDtTm)
+SELECT id, wic, item, food, cat, '000', descr, qty, amount, amount, 6, 'Service Site Redemption', '010', '012', issuance, 'BATCHUSER', strftime('%Y-%m-%d %H:%M:%S.000', 'now', 'start of day', '-' || days || ' days', '+10 hours')
+FROM (SELECT 1 AS id, 'W0000101' AS wic, 203 AS item, 103 AS food, '03' AS cat, 'Infant formula, 12 oz can' AS descr, 4 AS qty, 63.96 AS amount, 4101 AS issuance, 3 AS days
+    UNION ALL SELECT 2, 'W0000102', 201, 101, '01', 'Milk, 1 gallon', 2, 6.98, 4102, 10
+    UNION ALL SELECT 3, 'W0000101', 203, 103, '03', 'Infant formula, 12 oz can', 3, 47.97, 4103, 24
+    UNION ALL SELECT 4, 'W0000101', 201, 101, '01', 'Milk, 1 gallon', 1, 3.49, 4103, 45);
 
 -- F13 the participant's scanned documents (011 frmScannedDocumentInformation offers the document type "8", a receipt
 -- confirmation, for a scanned page; frmScannedDocuments shows a document's type by its description).

@@ -456,8 +456,8 @@ Partial Public Class VendorManager
             strClosingMonthYear = fiscalYear.ToString & FiscalYearEndMonth
 
             oFilters.Add(New Filter("VendorId", OperatorType.Equal, vendorId), ComparerType.And_)
-            oFilters.Add(New Filter("MonthYearOfRedemption", OperatorType.GreaterThan, strOpeningMonthYear), ComparerType.And_)
-            oFilters.Add(New Filter("MonthYearOfRedemption", OperatorType.LessThan, strClosingMonthYear), ComparerType.And_)
+            oFilters.Add(New Filter("MonthYearOfRedemption", OperatorType.GreaterThanOrEqual, strOpeningMonthYear), ComparerType.And_)
+            oFilters.Add(New Filter("MonthYearOfRedemption", OperatorType.LessThanOrEqual, strClosingMonthYear), ComparerType.And_)
             DBHelper.Search(RedemptionHistoryItemMapping.GetMappings, historyItems, oFilters)
 
             'Get the first months of data

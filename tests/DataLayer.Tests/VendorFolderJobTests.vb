@@ -65,11 +65,11 @@ Public Class VendorFolderJobTests
         Assert.Equal("54321", central.ExecuteScalar("SELECT PhysicalZipCode FROM VENDOR WHERE VENDORID = '302'"))
     End Sub
 
-    ''' <summary>VF4: the Redemption tab's history of a vendor holds its months' redemptions of the fiscal year asked for.</summary>
+    ''' <summary>VF4: the Redemption tab's history of a vendor holds its months' redemptions of the fiscal year asked for, its first month (October) among them.</summary>
     <Fact>
     Public Sub AVendorsRedemptionHistoryIsListed()
         Dim central = mServices.NewCentralHelper()
-        central.ExecuteNonQuery("INSERT INTO REDEMPTIONHISTORY (VENDORID, MONTHOFREDEMPTION, NUMFIREDEEMED, AMOUNTOFFIREDEEMED) VALUES ('311', '202511', 12, 345.50)")
+        central.ExecuteNonQuery("INSERT INTO REDEMPTIONHISTORY (VENDORID, MONTHOFREDEMPTION, NUMFIREDEEMED, AMOUNTOFFIREDEEMED) VALUES ('311', '202510', 12, 345.50)")
         central.ExecuteNonQuery("INSERT INTO REDEMPTIONHISTORY (VENDORID, MONTHOFREDEMPTION, NUMFIREDEEMED, AMOUNTOFFIREDEEMED) VALUES ('311', '202603', 8, 210.25)")
 
         Dim history As New RedemptionHistoryItems
