@@ -2224,8 +2224,8 @@ FROM d, (SELECT 0 AS k, '101' AS id UNION ALL SELECT 1, '102' UNION ALL SELECT 2
 -- A direct-distribution checkout's redeemed item (GetNextFoodInstrumentRedeemeditemid) takes a key after them.
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('FOODINSTRUMENTREDEEMEDITEM', 80036);
 -- P11 the items the North Clinic handed out against EBT issuances, as the EBT processor's files bring them (009
--- frmEBTViewServiceSiteRedemptions at the North Clinic lists them, online from the central database): formula and milk
--- to Ana Rivera and Lee Moss, 3, 10, 24 and 45 days before the database's making.
+-- frmEBTViewServiceSiteRedemptions lists them: a clinic session from its local database, as both are made from this
+-- file): formula and milk to Ana Rivera and Lee Moss, 3, 10, 24 and 45 days before the database's making.
 INSERT INTO ServiceSiteRedemptionLog (Id, StateWicId, DistributionItemId, FoodItemId, FoodItemCategory, FoodItemSubcategory, Description, Quantity, ClaimAmount, PaidAmount, TransactionTypeId, Note, AgencyId, ServiceSiteId, IssuanceNumber, CreateUserId, CreateDtTm)
 SELECT id, wic, item, food, cat, '000', descr, qty, amount, amount, 6, 'Service Site Redemption', '010', '012', issuance, 'BATCHUSER', strftime('%Y-%m-%d %H:%M:%S.000', 'now', 'start of day', '-' || days || ' days', '+10 hours')
 FROM (SELECT 1 AS id, 'W0000101' AS wic, 203 AS item, 103 AS food, '03' AS cat, 'Infant formula, 12 oz can' AS descr, 4 AS qty, 63.96 AS amount, 4101 AS issuance, 3 AS days
