@@ -276,8 +276,9 @@ Public Class SignatureDeviceController
             End If
             mIsOpen = False
             ' From the pad's timer thread (a ButtonPressed handler) the window is closed on its own thread: closed from
-            ' another thread, Mono disposes the form and leaves its window on the screen.
-            If Not mfrmLCDWindow Is Nothing AndAlso mfrmLCDWindow.InvokeRequired Then
+            ' another thread, Mono disposes the form and leaves its window on the screen. A window already closed has no
+            ' thread to run on (Mono still counts it as another thread's).
+            If Not mfrmLCDWindow Is Nothing AndAlso mfrmLCDWindow.IsHandleCreated AndAlso mfrmLCDWindow.InvokeRequired Then
                 mfrmLCDWindow.Invoke(New MethodInvoker(AddressOf CloseDevice))
                 Return
             End If
