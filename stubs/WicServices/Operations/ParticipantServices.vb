@@ -133,6 +133,11 @@ Namespace Global.WicServicesStandIn.Operations
             Return New WIC.Participant.EBTCardSignature().GetEBTCardSignature(stateWicID, PAN, createDate)
         End Function
 
+        ''' <summary>The signature a cardholder gives for a card (062 frmEBTCaptureCardESignature), saved as 055 EBTCardSignature saves it; its id.</summary>
+        Public Function SaveEBTCardSignature(ByVal agencyID As String, ByVal clinicID As String, ByVal stateWicID As String, ByVal firstName As String, ByVal lastName As String, ByVal proxyID As String, ByVal PAN As String, ByVal signature As String) As String
+            Return New WIC.Participant.EBTCardSignature().SaveEBTCardSignature(agencyID, clinicID, stateWicID, firstName, lastName, proxyID, PAN, signature)
+        End Function
+
         Public Function SaveProxyDOB(ByVal stateWicID As String, ByVal proxySeqNumber As String, ByVal dateOfBirth As Date, ByVal householdId As String) As String
             Call New WIC.Participant.EBTProxy(New WIC.Participant.dsEBTProxy()).SaveProxyDOB(stateWicID, proxySeqNumber, dateOfBirth, householdId)
             Return String.Empty
