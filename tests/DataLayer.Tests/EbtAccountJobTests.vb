@@ -50,11 +50,12 @@ Public Class EbtAccountJobTests
         Assert.Equal("1000 Account Setup", history(0).TransactionCode & " " & history(0).TransactionDescription)
     End Sub
 
-    ''' <summary>F7 View EBT Card History, View Signature (062 frmEBTViewSignature): the signature kept for the card on the day it was given.</summary>
+    ''' <summary>F7 the card's signature saved as frmEBTCaptureCardESignature saves it, and read back by View EBT Card History, View Signature (062 frmEBTViewSignature) for the day it was given.</summary>
     <Fact>
     Public Sub ACardsSignatureIsReadForItsDay()
-        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO EBTCardSignature (SignatureID, StateWicID, PAN, ESignature, CreateDate) VALUES (1, '30000003', '6100430000000013', 'SIGDATA', GetDate())")
-        Assert.Equal("SIGDATA", WIC.ServiceAgents.ServiceInstance.ParticipantServices().GetEBTCardSignature("30000003", "6100 4300 0000 0013", Today.ToString("MM/dd/yyyy")))
+        Dim services = WIC.ServiceAgents.ServiceInstance.ParticipantServices()
+        Call New WIC.Common.DataSetTranslator().CheckForException(services.SaveEBTCardSignature("010", "012", "30000003", "Nora", "Hale", "", "6100430000000013", "40,30 120,80 200,30"))
+        Assert.Equal("40,30 120,80 200,30", services.GetEBTCardSignature("30000003", "6100 4300 0000 0013", Today.ToString("MM/dd/yyyy")))
     End Sub
 
     ''' <summary>A history entry is shown at the time the processor logged it (HHmmssff).</summary>
