@@ -34,7 +34,6 @@ Public Class frmGenerateReports
     Private Const CloseoutSummaryItemText As String = "WIC Close-Out Summary Report"
     Private Const CloseoutSummarySubItemText As String = "The close-out summary of a month."
 
-    Private Const FoodObligationsReportFile As String = "FoodObligationsExpenditures.rpt"
     Private Const ObligationValueReportFile As String = "ObligValOutstandingFIsIssued.rpt"
     Private Const FIRejectedReportFile As String = "FIRejectedForPayment.rpt"
 #End Region
@@ -165,7 +164,7 @@ Public Class frmGenerateReports
             Me.Cursor = Cursors.WaitCursor
             data = ToReportData(WIC.ServiceAgents.ServiceInstance.FinancialServices().GetFoodObligationExpenditureReportData( _
                                     InvokedFromTypeEnum.UserInterface, ToYearMonth(dialog.ReportMonthYear), dialog.ReportBy, dialog.AgencyId, dialog.ClinicId, BusinessRules.GetReportHeading))
-            ReportManager.SendReport(New FoodObligationsExpendituresReportDefinition(data.GetReportData, data.GetReportParameters, FoodObligationsReportFile), dialog.ReportDestination, WIC.Shared.Settings.PrinterType.Report, PaperOrientation.Landscape)
+            ReportManager.SendReport(New FoodObligationsExpendituresReportDefinition(data.GetReportData, data.GetReportParameters, data.ReportName), dialog.ReportDestination, WIC.Shared.Settings.PrinterType.Report, PaperOrientation.Landscape)
         End If
     End Sub
 

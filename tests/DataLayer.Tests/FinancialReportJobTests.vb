@@ -102,4 +102,24 @@ Public Class FinancialReportJobTests
         Assert.Equal(4321.0, CDbl(row("SUMMARY_AMT")))
     End Sub
 
+    ''' <summary>
+    ''' Fm4: the food obligations and expenditures of the current month (sp_FIObligationCurr, chosen from process control)
+    ''' count the state's instruments of the month's sets by food instrument type: issued with their obligation, and the
+    ''' one paid in the month as redeemed and deobligated.
+    ''' </summary>
+    <Fact>
+    Public Sub FoodObligationsCountTheMonthsIssuedAndRedeemedInstruments()
+        Dim month As New Date(Today.Year, Today.Month, 1)
+        Dim db = mServices.NewCentralHelper()
+        db.ExecuteNonQuery(String.Format("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE) VALUES (70791, 'W0000101', '010', '011', 'C', '{0:yyyy-MM-dd}', '{0:yyyyMM}')", month))
+        db.ExecuteNonQuery(String.Format("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, FOODINSTRUMENTTYPE, OBLIGATIONAMT, PAIDAMT, PAIDDATE) VALUES (70791, 70791, '0', '10079', 30, 28, '{0:yyyy-MM-dd}')", month.AddDays(3)))
+        db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, FOODINSTRUMENTTYPE, OBLIGATIONAMT) VALUES (70792, 70791, '0', '10079', 25)")
+        Dim data As New WIC.Reporting.ReportData()
+        Dim xml As String = ServiceInstance.FinancialServices().GetFoodObligationExpenditureReportData(WIC.Common.InvokedFromTypeEnum.UserInterface, month.ToString("yyyyMM"), WIC.Common.StateOfficeReportEnum.State, "", "", "State WIC Office")
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(xml, CType(data, Object))
+
+        Dim row As DataRow = data.GetReportData().Tables("ObligationsExpendituresCurrent").Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("FoodInstrumentType")) = "10079")
+        Assert.Equal("State Total 2 55 1 30 1", String.Join(" ", row("RptLocation"), row("CountFIIssued"), CDbl(row("SumObligationAmt")), row("CountFIRedeemed"), CDbl(row("SumRedeemedAmt")), row("CountFIDeobligated")))
+    End Sub
+
 End Class

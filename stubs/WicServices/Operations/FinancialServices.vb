@@ -4,7 +4,8 @@
 ' (049 DBRebateInvoice), builds the invoice (049 SupplierRebateInvoiceData) with its breastfed counts, and gets the
 ' invoice's and its cover letter's report data (049 RptRebateInvoice) in two calls joined by the invoice table's name;
 ' the FNS-798 workbook's queries (049 FinancialManager.GetDataset) as text; the supplier rebate report (049 SupplierRebate);
-' the fund management summary (049 FundMgmtSummary) of a federal fiscal year and natural account.
+' the fund management summary (049 FundMgmtSummary) of a federal fiscal year and natural account; the food obligations and
+' expenditures of a month (049 FoodObligationsExpenditures).
 
 Imports WIC.FinancialManagement
 
@@ -94,6 +95,14 @@ Namespace Global.WicServicesStandIn.Operations
             report.StateFiscalAfterStartCYM = afterStart.ToString("yyyyMM")
             report.StateFiscalAfterStopCYM = afterStart.AddMonths(11).ToString("yyyyMM")
             Return report.GetReportData()
+        End Function
+
+        ''' <summary>
+        ''' The food obligations and expenditures of the month (yyyymm) for the clinic, agency or state chosen (049
+        ''' FoodObligationsExpenditures, which picks the current, prior or closeout month's procedure from process control).
+        ''' </summary>
+        Public Function GetFoodObligationExpenditureReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal reportType As WIC.Common.StateOfficeReportEnum, ByVal AgencyId As String, ByVal ClinicId As String, ByVal reportHeading As String) As WIC.Reporting.ReportData
+            Return New FoodObligationsExpenditures() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .ReportBy = reportType, .AgencyId = AgencyId, .ServiceSiteId = ClinicId, .ReportHeading = reportHeading}.GetReportData()
         End Function
 
         Private Shared Function Invoice(ByVal invoiceId As Integer, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String) As RptRebateInvoice
