@@ -43,4 +43,16 @@ Public Class LocalReferenceDataTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ACountyAddedIsBroughtByTheNextUpdateOfAWorkstationUpdatedBeforeIt()
+        ' As the county window saves one (U3), then the login's update asks for the tables changed since its last one (S2).
+        Dim manager As New WIC.Utilities.SystemManager()
+        Dim lastUpdate As Date = Today.AddDays(-1)
+        Assert.False(manager.GetLocalRefData(lastUpdate).Tables.Contains("County"))
+
+        manager.SaveCounty(New WIC.Utilities.County With {.CountyCode = "004", .Name = "Lake County", .FipsCode = "004", .StateCode = "ZZ"})
+
+        Assert.True(manager.GetLocalRefData(lastUpdate).Tables.Contains("County"))
+    End Sub
+
 End Class
