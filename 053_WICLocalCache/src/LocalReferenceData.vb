@@ -747,12 +747,12 @@ Public Class LocalReferenceData
 
     ''' <summary>
     ''' The table is fetched only when the file is missing; an existing file is never refreshed
-    ''' here. Windows file names ignore case, so this path matches the lower-case file that
-    ''' WriteLocalData writes.
+    ''' here. The path is the lower-case file that WriteLocalData writes (file names keep their
+    ''' case outside Windows).
     ''' </summary>
     Public Sub GetRiskFactorThreshold()
         Try
-            Dim xmlFile As String = Path.Combine(DataPath, "riskFactorThreshold.xml")
+            Dim xmlFile As String = Path.Combine(DataPath, "riskfactorthreshold.xml")
 
             If Not File.Exists(xmlFile) Then
                 RetrieveTable(RiskFactorThreshold)
@@ -771,7 +771,7 @@ Public Class LocalReferenceData
     ''' </summary>
     Public Sub GetRaceEthnicity()
         Try
-            Dim xmlFile As String = Path.Combine(DataPath, "raceEthnicity.xml")
+            Dim xmlFile As String = Path.Combine(DataPath, "raceethnicity.xml")
 
             If Not File.Exists(xmlFile) Then
                 RetrieveTable(RaceEthnicity)
