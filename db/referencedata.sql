@@ -1513,6 +1513,11 @@ INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('REBATESUPPLIER', 1);
 -- The last location id handed out (GetNextValue 'Location'): an agency saved in its settings window gets its own
 -- agency-level location after the three above.
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Location', 3);
+-- The last key handed out (GetNextValue) of each other table whose rows ship above with their keys: an education
+-- topic's class type, a corporate parent, a permission ... added in the windows takes the next key after them.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ClassType', 1), ('CorporateParent', 1), ('ComplaintType', 2), ('OtherOwnershipStructure', 1), ('VendorID', 103);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Feature', 892), ('Permission', 10892), ('HealthFacility', 2), ('MedicalHome', 2), ('REBATESCHEDULE', 1);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Manufacturer', 901), ('ManufacturerBrand', 901), ('ManufacturerBrandType', 902), ('Product', 902), ('Inventory', 902), ('InventoryLocation', 2);
 -- PROCESSCONTROL: the one row of the process control dates (022 SystemManager.GetProcessControlInformation; the fund,
 -- report and month-end windows, 041 RollDates) from the database's making: the month now is the current month end, the
 -- quarters, halves and years are calendar ones and federal (and state) ones beginning in October; FMYR is that fiscal year.

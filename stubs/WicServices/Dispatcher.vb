@@ -110,10 +110,16 @@ Namespace Global.WicServicesStandIn
             Dim parameters() As ParameterInfo = method.GetParameters()
             Dim values(parameters.Length - 1) As Object
             Dim used As New HashSet(Of XmlElement)
+            ' Elements named as the proxy's parameters are taken by the proxy's positions (a Nothing argument, which sends
+            ' no element, shifts the elements after it: SaveVendorImageAndOccurence without its follow-up activity).
+            Dim byProxy As Boolean = proxy IsNot Nothing AndAlso arguments.All(Function(e) sent.Contains(e.LocalName, StringComparer.OrdinalIgnoreCase))
             For i As Integer = 0 To parameters.Length - 1
                 Dim p As ParameterInfo = parameters(i)
                 Dim element As XmlElement = arguments.FirstOrDefault(Function(e) String.Equals(e.LocalName, p.Name, StringComparison.OrdinalIgnoreCase))
-                If element Is Nothing AndAlso i < arguments.Count AndAlso Not used.Contains(arguments(i)) AndAlso
+                Dim k As Integer = i
+                If element Is Nothing AndAlso byProxy AndAlso k < sent.Count Then element = arguments.FirstOrDefault(Function(e) String.Equals(e.LocalName, sent(k), StringComparison.OrdinalIgnoreCase) AndAlso
+                        Not used.Contains(e) AndAlso Not parameters.Any(Function(q) String.Equals(q.Name, e.LocalName, StringComparison.OrdinalIgnoreCase)))
+                If element Is Nothing AndAlso Not byProxy AndAlso i < arguments.Count AndAlso Not used.Contains(arguments(i)) AndAlso
                         Not parameters.Any(Function(q) String.Equals(q.Name, arguments(i).LocalName, StringComparison.OrdinalIgnoreCase)) Then element = arguments(i)
                 Dim type As Type = If(p.ParameterType.IsByRef, p.ParameterType.GetElementType(), p.ParameterType)
                 If element IsNot Nothing Then
