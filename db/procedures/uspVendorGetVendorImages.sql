@@ -3,14 +3,17 @@
 -- event's attached documents, 064 ctlDocumentScanning), those that meet every filter given: comma-separated vendor ids,
 -- event types (of the event, EVENT.TYPE, that the document's occurrence is; 57 is a document) and occurrence ids; the
 -- date/time added; added from @pStartDate to @pEndDate. The first result names the data set and the table of the
--- second (@pDatasetName, @pTableNames), as DBUtil.TransformDataSet reads it; the second holds VENDORIMAGE's columns, the
--- image itself (CONTENTS) only when @pSelectColumns names it, newest first.
+-- second (@pDatasetName, @pTableNames), as DBUtil.TransformDataSet reads it; the second holds VENDORIMAGE's columns named
+-- as @pSelectColumns names them ("[AddedDate] = [VENDORIMAGE].[ADDEDDTTM]", DBUtil.GetColumnsForSelect: the properties of
+-- VendorImage, which the agents read the rows into), the image itself (CONTENTS) only when @pSelectColumns names it,
+-- newest first.
 -- Parameters: @pVendorIds varchar(8000), @pEventTypeIds varchar(8000), @pOccurenceIds varchar(8000), @pAddedDate datetime, @pStartDate datetime, @pEndDate datetime, @pUseSingleTableView bit, @pDatasetName varchar(128), @pTableNames varchar(1000), @pSelectColumns varchar(8000)
 SET NOCOUNT ON;
 SELECT @pDatasetName AS DataSetName, 1 AS TableID, @pTableNames AS TableName;
-SELECT i.VendorId, i.ADDEDDTTM, i.DOCUMENTIMAGETYPECD, i.COMMENTS,
-       CASE WHEN CHARINDEX('CONTENTS', UPPER(ISNULL(@pSelectColumns, ''))) > 0 THEN i.CONTENTS END AS CONTENTS,
-       i.SHA512HASH, i.CREATEUSERID, i.CREATEDTTM, i.MODIFYUSERID, i.MODIFYDTTM, i.DOCFILEEXTENSION, i.OCCURENCEID
+SELECT i.VendorId AS VendorId, i.ADDEDDTTM AS AddedDate, i.DOCUMENTIMAGETYPECD AS DocumentImageTypeCd, i.COMMENTS AS Comments,
+       CASE WHEN CHARINDEX('CONTENTS', UPPER(ISNULL(@pSelectColumns, ''))) > 0 THEN i.CONTENTS END AS Contents,
+       i.SHA512HASH AS SHA512Hash, i.CREATEUSERID AS CreateUserId, i.CREATEDTTM AS CreateDate, i.MODIFYUSERID AS ModifyUserId,
+       i.MODIFYDTTM AS ModifyDate, i.DOCFILEEXTENSION AS DocFileExtension, i.OCCURENCEID AS OccurenceId
 FROM VENDORIMAGE i
 WHERE (@pVendorIds IS NULL OR ',' + @pVendorIds + ',' LIKE '%,' + i.VendorId + ',%')
   AND (@pEventTypeIds IS NULL OR EXISTS (SELECT 1 FROM EVENT e WHERE e.EVENTID = i.OCCURENCEID

@@ -7,6 +7,7 @@
 ' file sent to the processor (041's export), the retail items (064 frmManageRetailItems), the vendors' above-50% flags (064 frmAbove50PercentVendors)
 ' the vendor's violations the Event Log's violation alert check reads (036 ctlEvents.CheckViolationAlert) and the settings
 ' of the UPC MAR calculation and its Recalculate (040 frmMARManagement, by 059's EBTMARVariables and EBTMAR).
+' A vendor's document with its image, by date added or by occurrence (064 ctlDocumentScanning, frmDocument).
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -29,6 +30,19 @@ Namespace Global.WicServicesStandIn.Operations
                 DBHelper.DatabaseConnection.Close()
             End Try
             Return parents
+        End Function
+
+        ''' <summary>
+        ''' A vendor's document with its image, by the date/time it was added (064 ctlDocumentScanning's View Document), or
+        ''' the document of an occurrence (064 frmDocument, a Document event opened again): the vendor manager's
+        ''' GetVendorImages with the image data, as the XML of its data set the agent reads into VendorImages.
+        ''' </summary>
+        Public Function GetVendorImage(ByVal pVendorId As String, ByVal pAddedDate As Date) As String
+            Return WIC.Common.ObjectTranslator.toXML(New WIC.Vendor.VendorManager().GetVendorImages(pVendorId, Nothing, Nothing, pAddedDate, Nothing, Nothing, True, Nothing))
+        End Function
+
+        Public Function GetVendorScanEventImage(ByVal pVendorId As String, ByVal pOccurenceId As String) As String
+            Return WIC.Common.ObjectTranslator.toXML(New WIC.Vendor.VendorManager().GetVendorImages(pVendorId, Nothing, pOccurenceId, Nothing, Nothing, Nothing, True, Nothing))
         End Function
 
         ''' <summary>
