@@ -8930,6 +8930,19 @@ CREATE TABLE PEERGROUPVARIABLEVALUE (
     PRIMARY KEY (PeerGroup, VariableID)
 );
 
+-- PEERGROUPCHANGE: a vendor's peer group change from Reassess Peer Groups (059 VendorManager.SavePeerGroupReassessments:
+-- applied at once, AppliedDate, when effective today or earlier; else pending until 041 PerformPeerGroupReassessment).
+CREATE TABLE PEERGROUPCHANGE (
+    PeerGroupChangeID int IDENTITY(1,1) NOT NULL,
+    VendorID varchar(6) NOT NULL,
+    PeerGroup int NOT NULL,
+    EffectiveDate datetime NOT NULL,
+    AppliedDate datetime NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    PRIMARY KEY (PeerGroupChangeID)
+);
+
 -- PEERGROUPFOODITEMHISTORY: Mapping/PeerGroupFoodItemHistoryMapping.vb
 CREATE TABLE PEERGROUPFOODITEMHISTORY (
     PEERGROUP varchar(2) NOT NULL,
