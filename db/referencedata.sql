@@ -1721,6 +1721,9 @@ INSERT INTO MEDICALHOME (MEDICALHOMEID, MEDICALHOMENAME) VALUES (1, 'Capital Fam
 INSERT INTO MEDICALHOME (MEDICALHOMEID, MEDICALHOMENAME) VALUES (2, 'County Health Department');
 -- CORPORATEPARENT: a chain, the vendor list's corporate parent search and the vendor windows' corporate parent choice.
 INSERT INTO CORPORATEPARENT (CORPORATEPARENTID, NAME, TELEPHONE, FEDERALTAXNUMBER, USECORPPARENTBANKACCOUNT, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES (1, 'Capital Grocers Inc.', '5550100100', '990000001', 'N', 'N', 'setup', '2024-01-01');
+-- Two of the vendors are its stores (a corporation, as their applications give it: no window assigns a vendor's corporate
+-- parent), which the vendor folder shows as their owner and Manage Corporate Parent Zones groups into zones.
+UPDATE VENDOR SET OWNERSHIPSTRUCTURE = '1', CORPORATEPARENTID = 1 WHERE VENDORID IN ('101', '102');
 INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('HealthFacility', '2024-01-01');
 INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('MedicalHome', '2024-01-01');
 

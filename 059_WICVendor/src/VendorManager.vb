@@ -194,9 +194,7 @@ Partial Public Class VendorManager
 
                     For i = 0 To lCorporateParents.Count - 1
                         lCorporateParents(i).AddressesAndContacts = New dsAddressesAndContacts
-                        ' The procedure argument is whatever ToString of the parent returns,
-                        ' with quotes doubled.
-                        lSQL = "uspGetCorporateParentAddressAndContactInfo '" & Replace(lCorporateParents(i).ToString(), "'", "''") & "'"
+                        lSQL = "uspGetCorporateParentAddressAndContactInfo '" & Replace(lCorporateParents(i).CorporateParentId.ToString(), "'", "''") & "'"
                         lDataSet = DBHelper.ExecuteDataSet(lSQL)
 
                         ' This relies on the procedure returning contacts as the first table
