@@ -21,6 +21,16 @@ Public Class ReferenceUtilityJobTests
     End Sub
 
     <Fact>
+    Public Sub AGroupEducationTopicAddedIsSavedWithItsClassType()
+        ' As the education topics window adds a Group topic (U2): its class type takes the key after the shipped one.
+        Dim topic As New WIC.Participant.EducationTopic With {.TopicCode = 8, .MethodCode = "2", .TypeCode = "2", .Description = "Group class: reading labels", .IsActive = True}
+        Dim manager As New WIC.Participant.ParticipantManager()
+        manager.SaveEducationTopic(topic)
+
+        Assert.True(CInt(manager.DBHelper.ExecuteScalar("SELECT CLASSTYPEID FROM CLASSTYPE WHERE TOPIC = 'Group class: reading labels'")) > 1)
+    End Sub
+
+    <Fact>
     Public Sub AnAdjunctiveOptionMadeForIndividualsOnlyIsSavedSo()
         ' As the adjunctive eligibility window's OK saves a standard option changed (U4): its update command's procedure.
         Dim manager As New WIC.Participant.ParticipantManager()

@@ -457,4 +457,51 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(9901, CInt(central.ExecuteScalar("SELECT FOODINSTRUMENTID FROM RETURNEDCOMPLIANCEBUYFI WHERE SERIALNO = '10009901' AND VENDORID = '101'")))
     End Sub
 
+    ''' <summary>V12: the first corporate parent added (frmCorporateParent) is saved under a key past the shipped one.</summary>
+    <Fact>
+    Public Sub TheFirstCorporateParentAddedIsSavedUnderANewKey()
+        Dim xml As String = WIC.Common.Utilities.FromObjectToXML(New CorporateParent With {.Name = "Fresh Foods Group", .Telephone = "5555550300", .FederalTaxNumber = "990000002"})
+        Dim saved = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().SaveCorporateParent(xml), GetType(CorporateParent)), CorporateParent)
+
+        Assert.True(saved.CorporateParentId > 1)
+        Assert.Equal("Fresh Foods Group", mServices.NewCentralHelper().ExecuteScalar("SELECT NAME FROM CORPORATEPARENT WHERE CORPORATEPARENTID = " & saved.CorporateParentId))
+    End Sub
+
+    ''' <summary>V8: Reassess Peer Groups (frmPeerGroupReassessment) suggests for a vendor the peer group whose assessment range
+    ''' its sales fall in, and OK moves it there.</summary>
+    <Fact>
+    Public Sub ReassessingMovesAVendorToThePeerGroupOfItsSalesRange()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION, PERCENTOVER, BILLINGPERCENT) VALUES (7, 'Superstores', '10', 100)")
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, PEERGROUP, ANNUALFOODSALES) VALUES ('471', 'Maple Superstore', '3', 2, 2500000)")
+        Dim agent As New VendorServicesAgent()
+        Dim options As dsPeerGroupOptions = agent.GetPeerGroupAssessmentOptions(7)
+        Dim row = options.PeerGroupVariableValue.NewPeerGroupVariableValueRow()
+        row.PeerGroup = 7 : row.VariableID = 1 : row.Include = "Y" : row.Priority = 1 : row.MinimumValue = 2000000 : row.MaximumValue = 3000000
+        options.PeerGroupVariableValue.AddPeerGroupVariableValueRow(row)
+        agent.SavePeerGroupAssessmentOptions(options)
+
+        Dim reassessment As dsPeerGroupReassessment = agent.ReassessPeerGroups()
+        Assert.Equal("7", CStr(reassessment.Reassessments.Select("VendorID = '471'").Single()("SuggestedID")))
+        agent.SavePeerGroupReassessments(Date.Today, reassessment)
+
+        Assert.Equal(7, CInt(central.ExecuteScalar("SELECT PEERGROUP FROM VENDOR WHERE VENDORID = '471'")))
+    End Sub
+
+    ''' <summary>V5 VF2: a document uploaded (frmDocument, from the list's Attach Document or a Document event) is saved with its
+    ''' event, and View Document (ctlDocumentScanning) reads its image back.</summary>
+    <Fact>
+    Public Sub ADocumentUploadedIsSavedWithItsEventAndOpensAgain()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('461', 'Hazel Market', '3')")
+        Dim document As New VendorEvent With {.VendorId = "461", .Type = 57, .Description = "Document", .UserId = "clinic1", .StartDate = Date.Today, .ActionDate = Date.Today}
+        Dim image As New VendorImage With {.VendorId = "461", .Contents = New Byte() {255, 216, 255, 224, 1, 2}, .DocFileExtension = ".jpg", .AddedDate = Now, .DocumentImageTypeCd = "2", .Comments = "Store licence"}
+        Dim agent As New VendorServicesAgent()
+
+        Dim saved As VendorImage = agent.SaveVendorImageAndOccurence(document, Nothing, image, "clinic1")
+
+        Assert.Equal(57, CInt(mServices.NewCentralHelper().ExecuteScalar("SELECT TYPE FROM EVENT WHERE EVENTID = " & saved.OccurenceId & " AND VENDORID = '461'")))
+        Dim listed As VendorImage = agent.GetVendorImages("461", Nothing).Cast(Of VendorImage)().Single()
+        Assert.Equal(New Byte() {255, 216, 255, 224, 1, 2}, agent.GetVendorImage("461", listed.AddedDate).Contents)
+    End Sub
+
 End Class
