@@ -4,7 +4,7 @@
 ' the next two do not answer as the callers read it, (2) the first-commit server class that holds it (057's
 ' VendorService: its web method X or XXML),
 ' (3) the business manager that the agent's offline branch of that service calls, its method of the operation's name
-' (or of the name that branch calls it by). The parameters are read by element name into the serving method's parameter types;
+' (or of the name that branch calls it by). The parameters are read by element name (else by the proxy's positions) into the serving method's parameter types;
 ' the answer is written as the client's proxy (057 / 053) reads it.
 
 Imports System.Reflection
