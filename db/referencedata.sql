@@ -1533,6 +1533,16 @@ INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('REBATESUPPLIER', 1);
 -- The last location id handed out (GetNextValue 'Location'): an agency saved in its settings window gets its own
 -- agency-level location after the three above.
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Location', 3);
+-- The last key handed out (GetNextValue) of each other table whose rows ship above with their keys: an education
+-- topic's class type, a corporate parent, a permission ... added in the windows takes the next key after them.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ClassType', 1), ('CorporateParent', 1), ('ComplaintType', 2), ('OtherOwnershipStructure', 1), ('VendorID', 103);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Feature', 892), ('Permission', 10892), ('HealthFacility', 2), ('MedicalHome', 2), ('REBATESCHEDULE', 1);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Manufacturer', 901), ('ManufacturerBrand', 901), ('ManufacturerBrandType', 902), ('Product', 902), ('Inventory', 902), ('InventoryLocation', 2);
+-- The vendors' size as their applications give it (annual food and WIC sales, checkout registers, square footage): Reassess
+-- Peer Groups (059 VendorManager.ReassessPeerGroups) matches them with each peer group's assessment ranges.
+UPDATE VENDOR SET ANNUALFOODSALES = 1200000, ANNUALGROSSSALES = 1500000, ANNUALWICFOODSALES = 150000, CHECKOUTREGISTERS = 6, SQUAREFOOTAGE = 12000 WHERE VENDORID = '101';
+UPDATE VENDOR SET ANNUALFOODSALES = 250000, ANNUALGROSSSALES = 300000, ANNUALWICFOODSALES = 30000, CHECKOUTREGISTERS = 2, SQUAREFOOTAGE = 3000 WHERE VENDORID = '102';
+UPDATE VENDOR SET ANNUALFOODSALES = 300000, ANNUALGROSSSALES = 900000, ANNUALWICFOODSALES = 20000, CHECKOUTREGISTERS = 2, SQUAREFOOTAGE = 2500 WHERE VENDORID = '103';
 -- PROCESSCONTROL: the one row of the process control dates (022 SystemManager.GetProcessControlInformation; the fund,
 -- report and month-end windows, 041 RollDates) from the database's making: the month now is the current month end, the
 -- quarters, halves and years are calendar ones and federal (and state) ones beginning in October; FMYR is that fiscal year.
@@ -1731,6 +1741,9 @@ INSERT INTO MEDICALHOME (MEDICALHOMEID, MEDICALHOMENAME) VALUES (1, 'Capital Fam
 INSERT INTO MEDICALHOME (MEDICALHOMEID, MEDICALHOMENAME) VALUES (2, 'County Health Department');
 -- CORPORATEPARENT: a chain, the vendor list's corporate parent search and the vendor windows' corporate parent choice.
 INSERT INTO CORPORATEPARENT (CORPORATEPARENTID, NAME, TELEPHONE, FEDERALTAXNUMBER, USECORPPARENTBANKACCOUNT, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES (1, 'Capital Grocers Inc.', '5550100100', '990000001', 'N', 'N', 'setup', '2024-01-01');
+-- Two of the vendors are its stores (a corporation, as their applications give it: no window assigns a vendor's corporate
+-- parent), which the vendor folder shows as their owner and Manage Corporate Parent Zones groups into zones.
+UPDATE VENDOR SET OWNERSHIPSTRUCTURE = '1', CORPORATEPARENTID = 1 WHERE VENDORID IN ('101', '102');
 INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('HealthFacility', '2024-01-01');
 INSERT INTO REFERENCETABLECATALOG (REFERENCETABLECATALOGID, MODIFYDTTM) VALUES ('MedicalHome', '2024-01-01');
 

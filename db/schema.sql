@@ -8930,6 +8930,19 @@ CREATE TABLE PEERGROUPVARIABLEVALUE (
     PRIMARY KEY (PeerGroup, VariableID)
 );
 
+-- PEERGROUPCHANGE: a vendor's peer group change from Reassess Peer Groups (059 VendorManager.SavePeerGroupReassessments:
+-- applied at once, AppliedDate, when effective today or earlier; else pending until 041 PerformPeerGroupReassessment).
+CREATE TABLE PEERGROUPCHANGE (
+    PeerGroupChangeID int IDENTITY(1,1) NOT NULL,
+    VendorID varchar(6) NOT NULL,
+    PeerGroup int NOT NULL,
+    EffectiveDate datetime NOT NULL,
+    AppliedDate datetime NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDtTm datetime NULL,
+    PRIMARY KEY (PeerGroupChangeID)
+);
+
 -- PEERGROUPFOODITEMHISTORY: Mapping/PeerGroupFoodItemHistoryMapping.vb
 CREATE TABLE PEERGROUPFOODITEMHISTORY (
     PEERGROUP varchar(2) NOT NULL,
@@ -10345,14 +10358,15 @@ CREATE TABLE V_VendorParticipantRatio (
 );
 
 -- V_VENDORPROFILE (059 Mapping/VendorProfileListItemMapping.vb; VendorFolder's printed profile): each vendor with its
--- physical (Phys) and mailing (Mail) address, its county's name, the descriptions of its status and peer group.
+-- physical (Phys) and mailing (Mail) address, its county's name, the descriptions of its status and peer group;
+-- its gross sales and square footage as decimals, the profile's properties.
 CREATE VIEW V_VENDORPROFILE AS
-SELECT v.ACCOUNTNUMBER, v.ANNUALFOODSALES, v.ANNUALGROSSSALES, v.ANNUALNONFOODSALES, NULL AS AUTHORIZEDAGENTFIRSTNAME,
+SELECT v.ACCOUNTNUMBER, v.ANNUALFOODSALES, CAST(v.ANNUALGROSSSALES AS decimal(18,2)) AS ANNUALGROSSSALES, v.ANNUALNONFOODSALES, NULL AS AUTHORIZEDAGENTFIRSTNAME,
        NULL AS AUTHORIZEDAGENTLASTNAME, v.BANKNAME, v.BANKTRANSITNUMBER, v.CASHIERS, v.CENSUSTRACT, v.CHECKOUTREGISTERS,
        v.CONTRACTSTARTDATE, co.NAME AS COUNTY, v.DATEINITCONTRACT, v.DIRECTIONS, v.ELECTRONICSCANNERS, v.FEDERALTAXNUMBER,
        ma.Address1 AS MAILINGADDRESS1, ma.Address2 AS MAILINGADDRESS2, ma.City AS MAILINGCITY, ma.StateCd AS MAILINGSTATECD,
        ma.ZIPCode AS MAILINGZIPCODE, pa.Address1 AS PHYSICALADDRESS1, pa.Address2 AS PHYSICALADDRESS2, pa.City AS PHYSICALCITY,
-       pa.StateCd AS PHYSICALSTATECD, pa.ZIPCode AS PHYSICALZIPCODE, v.EMAILADDRESS, v.FAXNBR, v.SQUAREFOOTAGE, v.STAMPNUMBER,
+       pa.StateCd AS PHYSICALSTATECD, pa.ZIPCode AS PHYSICALZIPCODE, v.EMAILADDRESS, v.FAXNBR, CAST(v.SQUAREFOOTAGE AS decimal(18,2)) AS SQUAREFOOTAGE, v.STAMPNUMBER,
        v.STATESALESTAXNUMBER, v.TELEPHONE, v.TRADENAME, v.VENDORID, NULL AS WICCONTACTFIRSTNAME, NULL AS WICCONTACTLASTNAME,
        NULL AS FRIDAYCLOSE, NULL AS FRIDAYOPEN, v.CREATEDTTM, v.CREATEUSERID, NULL AS MONDAYCLOSE, NULL AS MONDAYOPEN,
        NULL AS SATURDAYCLOSE, NULL AS SATURDAYOPEN, NULL AS SUNDAYCLOSE, NULL AS SUNDAYOPEN, NULL AS THURSDAYCLOSE,
