@@ -95,6 +95,11 @@ Public Class CertifyJobTests
         unchecked.Add(RiskFactor("201", "1", True))
         Instance.ParticipantServicesAgent().AssignRiskFactors("20000001", unchecked)
         Assert.Equal({"331"}, Codes(woman.Certification.CertificationId))
+
+        ' The guided script's Demographics OK puts her risk factors under her categories now (uspCertContactUpdateRiskFactorCategories).
+        Exec("UPDATE RISKFACTOR SET WICSTATUS = 'B', AMOUNTBREASTFEEDING = '2' WHERE CERTIFICATIONID = {0}", woman.Certification.CertificationId)
+        Instance.ParticipantServicesAgent().UpdateRiskFactorCategories(Instance.ParticipantServicesAgent().GetParticipant("20000001"))
+        Assert.Equal("P1", mServer.NewHelper().ExecuteScalar(String.Format("SELECT WICSTATUS || AGECATEGORYID FROM RISKFACTOR WHERE CERTIFICATIONID = {0} AND AMOUNTBREASTFEEDING = '4'", woman.Certification.CertificationId)))
     End Sub
 
     ''' <summary>
@@ -219,6 +224,25 @@ Public Class IssueBenefitsJobTests
         process = NewCheckProcess()
         Dim again = process.GetQualifiedMembers(process.GetMembersInfos("10000001"), False, False).Cast(Of WIC.FoodInstruments.MemberIssuance)().Single()
         Assert.Equal(Today < monthEnd, again.DisplayAsError)
+    End Sub
+
+    <Fact>
+    Public Sub APartiallyBreastfeedingMotherQualifiesUntilHerInfantsFormulaPassesThePartialMaximum()
+        Dim firstOfMonth As New Date(Today.Year, Today.Month, 1)
+        AddHousehold("10000002")
+        AddMember("20000003", "10000002", "Greta", Today.AddYears(-28), "B", 3, firstOfMonth.AddMonths(6).AddDays(-1))
+        AddMember("20000004", "10000002", "Ida", Today.AddMonths(-2), "I", 4, firstOfMonth.AddMonths(6).AddDays(-1))
+        Exec("INSERT INTO CHILD (STATEWICID, MOTHERSTATEWICID, CURRENTLYBREASTFED, AMOUNTBREASTFEEDING) VALUES ('20000004', '20000003', 'Y', '2')")
+        For Each c In {"3, '20000003', 'B'", "4, '20000004', 'I'"}
+            Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTWICSTATUS, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, AGENCYID, SERVICESITEID, PHYSICALLYPRESENT, HIGHRISK, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES ({0}, '{1:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '{2:yyyy-MM-dd}', '1', '010', '011', 'Y', 'N', 'setup', '{1:yyyy-MM-dd}', 'N')", c, firstOfMonth, firstOfMonth.AddMonths(6).AddDays(-1))
+        Next
+        Exec("INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active) VALUES ('I', '1', 'A', '2', 'N', 4, 0, 4, 4, 4, 4, 1, 1, 'F', 'Y')")
+        Exec("INSERT INTO FOODPRESCRIPTION (STATEWICID, PRESCRIPTIONDATE, WICSTATUS, FOODPRESCRIPTIONTYPEID, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ('20000004', '{0:yyyy-MM-dd}', 'I', 1, 'N', 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
+        Exec("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('20000004', '{0:yyyy-MM-dd}', 103, 4, 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
+        Dim agent = Instance.ParticipantServicesAgent()
+        Assert.False(agent.IsMotherOfInfantReceivingMoreThanMaximumAmountOfFormula("20000003", 3))
+        Exec("UPDATE FOODPRESCRIPTIONITEM SET ITEMQUANTITY = 9 WHERE STATEWICID = '20000004'")
+        Assert.True(agent.IsMotherOfInfantReceivingMoreThanMaximumAmountOfFormula("20000003", 3))
     End Sub
 
 End Class
