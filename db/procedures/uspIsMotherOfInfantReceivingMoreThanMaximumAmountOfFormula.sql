@@ -2,8 +2,9 @@
 -- (stubs/SqlServer) runs from this file.
 -- Whether a breastfeeding woman's infant gets more formula than a partially breastfed infant may (055
 -- ParticipantManager.IsMotherOfInfantReceivingMoreThanMaximumAmountOfFormula, which 009 CheckProcess asks before
--- issuing her benefits and reads as a Boolean): 1 when an infant member (WICSTATUS 'I') whose mother (CHILD
--- MOTHERSTATEWICID) is the woman of certification @pCertificationId has, on its latest food prescription up to today,
+-- issuing her benefits and reads as a Boolean): 1 when an infant member (WICSTATUS 'I') of certification
+-- @pCertificationId (an infant of its postpartum period, POSTPARTUMINFANT, or whose mother, CHILD MOTHERSTATEWICID, is
+-- the certification's woman) has, on its latest food prescription up to today,
 -- more infant formula (items of base food category 'A') than the largest maximum (MaxQty) of the active formula limits
 -- of a partially breastfed infant (BaseFoodCategoryLimits: WIC status 'I', breastfeeding amount '2', not multiples)
 -- of an age category (AGECATEGORY, in months) that holds the infant's age; else 0 (also where no such limit is kept).
@@ -12,9 +13,10 @@ SET NOCOUNT ON;
 SELECT CASE WHEN EXISTS (
     SELECT 1
     FROM CERTCONTACT c
-    JOIN CHILD ch ON ch.MOTHERSTATEWICID = c.STATEWICID
-    JOIN MEMBER i ON i.STATEWICID = ch.STATEWICID AND i.WICSTATUS = 'I'
+    JOIN MEMBER i ON i.WICSTATUS = 'I'
     WHERE c.CERTIFICATIONID = @pCertificationId
+      AND (i.STATEWICID IN (SELECT pi.STATEWICID FROM POSTPARTUMINFANT pi WHERE pi.POSTPARTUMID = c.POSTPARTUMID)
+           OR i.STATEWICID IN (SELECT ch.STATEWICID FROM CHILD ch WHERE ch.MOTHERSTATEWICID = c.STATEWICID))
       AND (SELECT SUM(fi.ITEMQUANTITY)
            FROM FOODPRESCRIPTIONITEM fi JOIN FOODITEM f ON f.FOODITEMID = fi.FOODITEMID AND f.BASEFOODCATEGORYID = 'A'
            WHERE fi.STATEWICID = i.STATEWICID
