@@ -1,7 +1,7 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.CaseLoadServices: the operations of CaseLoadServices that no manager serves, written from their callers
 ' (062 frmStateOfficeReportList): the state-office reports over 044's report classes (UnduplicatedEnrollmentYearly,
-' IncomeEligibility, ClinicActivity, rptdParticipationWicUnDupli), each given what the caller sends.
+' IncomeEligibility, ClinicActivity, rptdParticipationWicUnDupli, FIRedemption), each given what the caller sends.
 
 Imports WIC.CaseloadMgmt
 
@@ -23,6 +23,10 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function LoadRptdParticipationWicUnDuplicated(ByVal reportMonth As Integer, ByVal reportYear As Integer, ByVal reported As Boolean) As dsrptdParticipationWicUnDupli
             Return New rptdParticipationWicUnDupli(New dsrptdParticipationWicUnDupli()).LoadRptdParticipationWicUnDuplicated(reportMonth, reportYear, reported)
+        End Function
+
+        Public Function LoadFIRedemption(ByVal AgencyId As String, ByVal ClinicID As String, ByVal ReportBY As Integer, ByVal SelectedMonth As Integer, ByVal SelectedYear As Integer, ByVal Wicstatus As String) As dsFIRedemption
+            Return New FIRedemption(New dsFIRedemption()).LoadFIRedemption(ClinicID, AgencyId, ReportBY, SelectedMonth, SelectedYear, Wicstatus)
         End Function
 
     End Class
