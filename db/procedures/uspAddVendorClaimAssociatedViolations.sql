@@ -1,0 +1,10 @@
+-- uspAddVendorClaimAssociatedViolations: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
+-- The violations of vendor @VendorID that a new claim may be associated with (059 VendorManager.AddVendorClaimAssociatedViolations
+-- fills an untyped data set; 064 frmVendorClaim lists its first table, one row a violation with its OccurredDate, Description and VIOLATIONID, beside an unbound tick column ): each violation of the vendor (VIOLATION) with the description of its type (VIOLATIONTYPE), latest first.
+-- Parameters: @VendorID varchar(6)
+SET NOCOUNT ON;
+SELECT v.VIOLATIONID, v.OCCURREDDATE AS OccurredDate, t.DESCRIPTION AS Description, v.CATEGORY, v.VIOLATIONTYPEID
+FROM VIOLATION v
+LEFT JOIN VIOLATIONTYPE t ON t.CATEGORY = v.CATEGORY AND t.VIOLATIONTYPEID = v.VIOLATIONTYPEID
+WHERE v.VENDORID = @VendorID
+ORDER BY v.OCCURREDDATE DESC, v.VIOLATIONID;
