@@ -1,7 +1,8 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.CaseLoadServices: the operations of CaseLoadServices that no manager serves, written from their callers
 ' (062 frmStateOfficeReportList): the state-office reports over 044's report classes (UnduplicatedEnrollmentYearly,
-' IncomeEligibility, ClinicActivity, rptdParticipationWicUnDupli, FIRedemption), each given what the caller sends.
+' IncomeEligibility, ClinicActivity, rptdParticipationWicUnDupli, FIRedemption, CompPrenatalPostpartumCert,
+' ReportedParticipationVersusCaseloadAssigned), each given what the caller sends.
 
 Imports WIC.CaseloadMgmt
 
@@ -27,6 +28,14 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function LoadFIRedemption(ByVal AgencyId As String, ByVal ClinicID As String, ByVal ReportBY As Integer, ByVal SelectedMonth As Integer, ByVal SelectedYear As Integer, ByVal Wicstatus As String) As dsFIRedemption
             Return New FIRedemption(New dsFIRedemption()).LoadFIRedemption(ClinicID, AgencyId, ReportBY, SelectedMonth, SelectedYear, Wicstatus)
+        End Function
+
+        Public Function LoadComPrenatalPostpartumCert(ByVal reportBy As Integer, ByVal agencyId As String, ByVal startPeriod As String, ByVal endPeriod As String) As dsComPrenatalPostpartumCert
+            Return New CompPrenatalPostpartumCert(New dsComPrenatalPostpartumCert()).LoadComPrenatalPostpartumCert(reportBy, agencyId, startPeriod, endPeriod)
+        End Function
+
+        Public Function LoadReportedParticipationVsCaseloadAssigned(ByVal month As Integer, ByVal year As Integer) As dsRptdParticipationVersusCaseloadAssigned
+            Return New ReportedParticipationVersusCaseloadAssigned(New dsRptdParticipationVersusCaseloadAssigned()).LoadRptdParticipationVersusCaseloadAssigned(month, year)
         End Function
 
     End Class

@@ -10,7 +10,9 @@
 ' food price multipliers' save (040 frmMaintainFoodPriceMultipliers); the national UPC file's import (066 frmUPCImport);
 ' a benefit set's batch issue detail (062 ctlFIHistory), the empty text for a set in no batch, which the agent reads as an
 ' empty detail; an EBT issuance's number, its pending log and its cross-reference update (009 EBTIssuanceSender), by 050 EBTIssuance
-' as the agent's offline branch calls it, the lists and data set read from the XML the agent sends.
+' as the agent's offline branch calls it, the lists and data set read from the XML the agent sends; the state office's
+' Overpriced Checks, Bank Reconciliation Control and Initial and Closeout Participation reports (062 frmStateOfficeReportList)
+' over 050's report classes (OverpricedChecks, BankReconciliation, InitAndClosoutParticipation).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -86,6 +88,18 @@ Namespace Global.WicServicesStandIn.Operations
 
         Private Shared Function AsText(ByVal mode As WIC.Common.Utilities.EBTBenefitMessageMode) As String
             Return Answers.TranslatorXml(CStr(CInt(mode)))
+        End Function
+
+        Public Function GetOverpricedChecks(ByVal FromDate As Date, ByVal ToDate As Date) As WIC.FoodInstruments.dsOverpricedChecks
+            Return New WIC.FoodInstruments.OverpricedChecks(FromDate, ToDate).LoadData()
+        End Function
+
+        Public Function LoadBankReconciliationControl(ByVal FromDate As Date, ByVal ToDate As Date, ByVal AsSummary As Boolean) As WIC.FoodInstruments.dsBankReconciliationControl
+            Return New WIC.FoodInstruments.BankReconciliation(FromDate, ToDate, AsSummary).LoadData()
+        End Function
+
+        Public Function GetInitAndCloseoutParticipation(ByVal ParticipationCYM As String) As WIC.FoodInstruments.dsInitAndCloseoutParticipation
+            Return New WIC.FoodInstruments.InitAndClosoutParticipation(ParticipationCYM).LoadData()
         End Function
 
     End Class

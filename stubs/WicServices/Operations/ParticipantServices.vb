@@ -6,7 +6,8 @@
 ' saved to the processor (stand-in: EbtProcessor) through 055's EBTHouseholdAccount messages and 052's
 ' QUALATIATransaction (and the cards' history and signatures, PIN and bad PIN count resets and the account's balance), the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
 ' cardholders in EBTPROXYDATA (055 EBTProxy); an EBT issuance's benefit message (009 EBTIssuanceSender, F5), sent to the
-' processor by 055's ParticipantManager and answered as the reply's data set XML, which the sender reads.
+' processor by 055's ParticipantManager and answered as the reply's data set XML, which the sender reads; the Enrollees by
+' County/Municipality report (062 frmEnrolleesbyCounty) over 055 EnrolleesByCountyMunicipality.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -165,6 +166,10 @@ Namespace Global.WicServicesStandIn.Operations
                 DBHelper.DatabaseConnection.Close()
             End Try
             Return profiles
+        End Function
+
+        Public Function LoadEnrolleesByCountyMunicipality(ByVal agencyId As String, ByVal clinicId As String, ByVal state As String, ByVal countys As String) As WIC.Participant.dsEnrolleesByCountyMunicipality
+            Return New WIC.Participant.EnrolleesByCountyMunicipality(New WIC.Participant.dsEnrolleesByCountyMunicipality()).LoadEnrolleesByCountyMunicipality(agencyId, clinicId, state, countys)
         End Function
 
     End Class
