@@ -2,7 +2,7 @@
 ' Operations.CaseLoadServices: the operations of CaseLoadServices that no manager serves, written from their callers
 ' (062 frmStateOfficeReportList): the state-office reports over 044's report classes (UnduplicatedEnrollmentYearly,
 ' IncomeEligibility, ClinicActivity, rptdParticipationWicUnDupli, FIRedemption, CompPrenatalPostpartumCert,
-' ReportedParticipationVersusCaseloadAssigned), each given what the caller sends.
+' ReportedParticipationVersusCaseloadAssigned, CaseloadAssignedCompEnroll), each given what the caller sends.
 
 Imports WIC.CaseloadMgmt
 
@@ -36,6 +36,10 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function LoadReportedParticipationVsCaseloadAssigned(ByVal month As Integer, ByVal year As Integer) As dsRptdParticipationVersusCaseloadAssigned
             Return New ReportedParticipationVersusCaseloadAssigned(New dsRptdParticipationVersusCaseloadAssigned()).LoadRptdParticipationVersusCaseloadAssigned(month, year)
+        End Function
+
+        Public Function LoadCaseloadAssignedComparisonEnroll(ByVal month As Integer, ByVal year As Integer, ByVal closeOutMothCCYYMM As String, ByVal isEnrollment As Boolean) As dsCaseloadAssignedComparisonEnroll
+            Return New CaseloadAssignedCompEnroll(New dsCaseloadAssignedComparisonEnroll()).LoadCaseloadAssignedComparisonEnroll(month, year, closeOutMothCCYYMM, isEnrollment)
         End Function
 
     End Class
