@@ -7,7 +7,10 @@
 ''' folder's EBT shopping list (GetEbtIssuance, its text parameters sent as NVarChar), the state office's Redeemed
 ''' and Reported Participation WIC - Monthly Unduplicated (uspRedeem/uspRptdParticipationWicUnduplicated_Select), its Clinic
 ''' Activity (uspClinicActivity_Select and its STATE totals over V_CLINIC_ACTIVITY), its Staff Activity (the query texts of
-''' V_STAFFACTIVITY and V_STAFFACTIVITY_STATEWIDE) and Breastfeeding Summary (GetBFSummary).
+''' V_STAFFACTIVITY and V_STAFFACTIVITY_STATEWIDE) and Breastfeeding Summary (GetBFSummary); the state office's reports over
+''' benefit sets, instruments and certifications of a month (FI Redemption, Comparison of Prenatal and Postpartum
+''' Certifications, Initial and Closeout Participation, Overpriced Checks, Bank Reconciliation Control, Checks with No Issuance
+''' Information, Reported Participation versus and Caseload Assigned Comparison).
 ''' </summary>
 Public Class ParticipantReportJobTests
     Inherits ClinicJobTestBase
@@ -184,6 +187,32 @@ Public Class ParticipantReportJobTests
         Dim items = New WIC.Breastfeeding.BreastFeedingManager().GetBFSummaryReportItems("010", "011", 3, 2025, StateOfficeReportEnum.SelectClinic)
         Assert.Equal({"011:2:1:1:50:100:50"}, items.Cast(Of WIC.Breastfeeding.BFSummaryListItem)().Select(Function(i) i.ClinicId & ":" & i.TotalInfants & ":" & i.TotalBFInfants & ":" &
             i.TotalExclusivelyBFInfants & ":" & i.InfantsExclusivelyBreastfedPercent & ":" & i.BFInfantsExclusivelyBreastfedPercent & ":" & i.BFInfantsPercent))
+    End Sub
+
+    <Fact>
+    Public Sub TheStateOfficeMonthReportsCountTheMonthsSetsInstrumentsAndCertifications()
+        AddHousehold("10000101")
+        AddMember("20000101", "10000101", "Greta", New Date(1998, 4, 2), "B", 101, New Date(2026, 3, 31))
+        Exec("INSERT INTO POSTPARTUM (POSTPARTUMID, STATEWICID, ONWICDURINGPREGNANCY) VALUES (101, '20000101', 'Y')")
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, POSTPARTUMID, AGENCYID, SERVICESITEID, CERTWICSTATUS) VALUES (101, '20000101', '2025-10-01', '2026-03-31', '2', 101, '010', '011', 'B')")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, PRIORITY, ISSUEDDATE, PARTICIPATIONDATE) VALUES (101, '20000101', '010', '011', 'B', '2', '2025-10-02', 202510)")
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, OBLIGATIONAMT, PAIDAMT, PAIDDATE) VALUES (101, 101, 'X0000101', 'T1', 10, 12.5, '2025-10-15'), (102, 101, 'X0000102', 'T2', 9, NULL, NULL), (103, NULL, 'X0000103', 'T3', NULL, 5, '2025-10-20')")
+
+        Dim redemption = New WIC.CaseloadMgmt.FIRedemption(New WIC.CaseloadMgmt.dsFIRedemption).LoadFIRedemption("011", "010", 1, 10, 2025, "B").FIRedemption
+        Assert.Equal({"T1:1:1:12.50", "T2:1:0:0.00"}, redemption.Select(Function(r) r.FOODINSTRUMENTTYPE & ":" & r.NoChecksISSued & ":" & r.NOChecksRedeemed & ":" & r.AmountRedeemed.ToString("0.00")))
+        Dim comparison = New WIC.CaseloadMgmt.CompPrenatalPostpartumCert(New WIC.CaseloadMgmt.dsComPrenatalPostpartumCert).LoadComPrenatalPostpartumCert(1, "010", "202510", "202510").ComPrenatalPostpartumCert.Single()
+        Assert.Equal("1:1:100.00", comparison.TOTAL & ":" & comparison.BF_WIC & ":" & comparison.BF_WICPct.ToString("0.00"))
+        Assert.Equal(1, New WIC.FoodInstruments.InitAndClosoutParticipation("202510").LoadData().dtInitAndCloseoutParticipation.Single().MembersToday)
+        Assert.Equal({"X0000101:2.5"}, New WIC.FoodInstruments.OverpricedChecks(New Date(2025, 10, 1), New Date(2025, 10, 31)).LoadData().dtOverpricedChecks.Select(Function(r) r.SerialNo & ":" & r.AmtOver))
+        Dim bank = New WIC.FoodInstruments.BankReconciliation(New Date(2025, 10, 1), New Date(2025, 10, 31), True).LoadData().BankReconciliationControl.Single()
+        Assert.Equal("17.5:2", bank.PaidTotal & ":" & bank.PaidCount)
+        Assert.Equal({"X0000103"}, New WIC.FoodInstruments.FoodInstrumentsManager().GetListOfPaidItemsWithoutIssuanceMN(10, 2025).dsPaidWithoutIssuance.Select(Function(r) r.SerialNo))
+        Assert.Equal({"B:1"}, New WIC.CaseloadMgmt.ReportedParticipationVersusCaseloadAssigned(New WIC.CaseloadMgmt.dsRptdParticipationVersusCaseloadAssigned).LoadRptdParticipationVersusCaseloadAssigned(10, 2025) _
+            .RptdParticipationVersusCaseloadAssigned.Select(Function(r) r.WICSTATUS & ":" & r.RPTDPARTIC))
+        For Each enrollment In {True, False}
+            Dim caseload = New WIC.CaseloadMgmt.CaseloadAssignedCompEnroll(New WIC.CaseloadMgmt.dsCaseloadAssignedComparisonEnroll).LoadCaseloadAssignedComparisonEnroll(10, 2025, "", enrollment)
+            Assert.Equal({"2:B:1:0"}, caseload.CaseloadAssignedCompEnroll.Where(Function(r) r.PRIORITY = "2").Select(Function(r) r.PRIORITY & ":" & r.WICSTATUS & ":" & r.OCT & ":" & r.NOV))
+        Next
     End Sub
 
 End Class
