@@ -190,4 +190,13 @@ Public Class ManagementConsoleJobTests
         Assert.Equal("Ann", mServices.NewCentralHelper().ExecuteScalar("SELECT FIRSTNAME FROM EBTNOTIFICATION"))
     End Sub
 
+    <Fact>
+    Public Sub TheDeveloperInformationNamesTheCentralDatabaseServer()
+        ' As frmMain's developer information reads it: the server, its version and the central database (uspDBInfo1).
+        Dim info = New DataSyncServicesMIMETOAgent().GetOnlineDBInfo()
+        Assert.Equal("", If(info.LastErr, ""))
+        Assert.Equal("WICCentral", info.DBName)
+        Assert.Contains("ServerName: " & info.ServerName, info.FullInfo())
+    End Sub
+
 End Class
