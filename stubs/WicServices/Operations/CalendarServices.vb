@@ -1,6 +1,7 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.CalendarServices: the calendar service's operations that no manager method serves, written from their
-' callers (018 MasterCalendar's windows), on the central database through 043's calendar classes.
+' callers (018 MasterCalendar's windows; the Upcoming Appointments list of 005 frmReportDialog), on the central database
+' through 043's calendar classes.
 
 Imports DRALENIA.BPDS.DataAccess
 Imports WIC.Calendar
@@ -93,6 +94,10 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function GetCalendarClinicDetail(ByVal agencyId As String, ByVal clinicId As String, ByVal startDate As String, ByVal endDate As String) As dsClinicDetail
             Dim detail As New dsClinicDetail()
             Return If(New ClinicDetail(detail).GetCalendarClinicDetail(agencyId, clinicId, startDate, endDate), detail)
+        End Function
+
+        Public Function LoadUpcomingAppointments(ByVal agencyId As String, ByVal clinicIds As String, ByVal startDate As Date, ByVal endDate As Date, ByVal resourceId As Integer, ByVal isHighRisk As Boolean) As dsUpComingApp
+            Return New UpComingAppointments(New dsUpComingApp()).LoadUpcomingAppointments(agencyId, clinicIds, startDate, endDate, resourceId, isHighRisk)
         End Function
 
     End Class
