@@ -7,7 +7,8 @@
 ' QUALATIATransaction (and the cards' history and signatures, PIN and bad PIN count resets and the account's balance), the cardholder ids kept in HOUSEHOLD, the birth dates of the household's representatives as
 ' cardholders in EBTPROXYDATA (055 EBTProxy); an EBT issuance's benefit message (009 EBTIssuanceSender, F5), sent to the
 ' processor by 055's ParticipantManager and answered as the reply's data set XML, which the sender reads; the Enrollees by
-' County/Municipality report (062 frmEnrolleesbyCounty) over 055 EnrolleesByCountyMunicipality.
+' County/Municipality report (062 frmEnrolleesbyCounty) over 055 EnrolleesByCountyMunicipality and the BMI report (062
+' frmStateOfficeReportList) over 055 WeightStatusBMIReport.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -170,6 +171,10 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function LoadEnrolleesByCountyMunicipality(ByVal agencyId As String, ByVal clinicId As String, ByVal state As String, ByVal countys As String) As WIC.Participant.dsEnrolleesByCountyMunicipality
             Return New WIC.Participant.EnrolleesByCountyMunicipality(New WIC.Participant.dsEnrolleesByCountyMunicipality()).LoadEnrolleesByCountyMunicipality(agencyId, clinicId, state, countys)
+        End Function
+
+        Public Function LoadBMI(ByVal ReportingCYM As String) As WIC.Participant.dsWeightStatusBMIData
+            Return New WIC.Participant.WeightStatusBMIReport(ReportingCYM).LoadBMI()
         End Function
 
     End Class
