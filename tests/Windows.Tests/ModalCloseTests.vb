@@ -59,4 +59,32 @@ Public Class ModalCloseTests
         End Using
     End Sub
 
+    ''' <summary>Issue 44: a main window whose Closing calls Application.Exit (ParticipantList's CloseClinicApplication) closes:
+    ''' Mono's Application.Exit raised that Closing again and again until the stack overflowed. On a thread of its own, so
+    ''' the exit's quit message ends no other test's loop.</summary>
+    <Fact>
+    Public Sub AnExitCalledFromTheClosingOfAWindowRaisesItsClosingOnce()
+        Dim closings As Integer = 0
+        Dim program As New Threading.Thread(
+            Sub()
+                Using list As New DRALENIA.BPDS.Windows.Forms.Form(), clock As New Timer()
+                    AddHandler list.Closing, Sub()
+                                                 closings += 1
+                                                 If closings < 3 Then Application.Exit()
+                                             End Sub
+                    AddHandler list.Shown, Sub() clock.Start()
+                    clock.Interval = 100
+                    AddHandler clock.Tick, Sub()
+                                               clock.Stop()
+                                               list.Close()
+                                           End Sub
+                    Application.Run(list)
+                End Using
+            End Sub)
+        program.SetApartmentState(Threading.ApartmentState.STA)
+        program.Start()
+        Assert.True(program.Join(30000))
+        Assert.Equal(1, closings)
+    End Sub
+
 End Class

@@ -755,6 +755,18 @@ Public Class Form
         If Modal AndAlso Not Visible AndAlso DialogResult = System.Windows.Forms.DialogResult.None Then DialogResult = System.Windows.Forms.DialogResult.Cancel
         MyBase.OnVisibleChanged(e)
     End Sub
+    ' Windows raises no Closing again for an exit already under way; Mono's Application.Exit called from a Closing handler
+    ' (ParticipantList's) raised that form's Closing again without end: a Closing raised within its own is skipped.
+    Private mClosing As Boolean
+    Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
+        If mClosing Then Return
+        mClosing = True
+        Try
+            MyBase.OnClosing(e)
+        Finally
+            mClosing = False
+        End Try
+    End Sub
     Public Overridable Overloads Sub Show()
         MyBase.Show()
     End Sub
