@@ -166,11 +166,13 @@ Partial Public Class frmFoodItemWizard
         f.FormBorderStyle = FormBorderStyle.None
         ' A form must stop being top-level before it can be added to the panel's Controls.
         f.TopLevel = False
-        f.Dock = DockStyle.Fill
         ' Clear only detaches the previous step. Step forms stay in their fields and are reused.
         pnlMain.Controls.Clear()
         pnlMain.Controls.Add(f)
         f.Show()
+        ' Docked once shown: Mono scales step 1 by its font as it loads (Windows, at its designed font, does not); docked
+        ' before, the step kept its right-anchored Next, Back and Cancel past the window's right edge.
+        f.Dock = DockStyle.Fill
         f.Focus()
     End Sub
 

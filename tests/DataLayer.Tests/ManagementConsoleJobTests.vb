@@ -190,4 +190,18 @@ Public Class ManagementConsoleJobTests
         Assert.Equal("Ann", mServices.NewCentralHelper().ExecuteScalar("SELECT FIRSTNAME FROM EBTNOTIFICATION"))
     End Sub
 
+    <Fact>
+    Public Sub TheFoodItemWizardsFirstStepHasItsButtonsInsideTheWindow()
+        ' Issue 46: as Food Items > Add opens the wizard (U1): Mono scales step 1 by its font as it loads, and docked before
+        ' that, its Back, Next and Cancel (anchored to the right) lay past the window's right edge.
+        Using wizard As New WicRefUtil.frmFoodItemWizard(WIC.Windows.Common.FormModeTypeEnum.Add)
+            wizard.Show()
+            For Each name As String In {"btnPrevious", "btnNext", "btnCancel"}
+                Dim button As System.Windows.Forms.Control = wizard.Controls.Find(name, True).Single()
+                Assert.InRange(button.Right, 1, button.Parent.ClientSize.Width)
+                Assert.Equal(wizard.ClientSize.Width, button.Parent.ClientSize.Width)
+            Next
+        End Using
+    End Sub
+
 End Class
