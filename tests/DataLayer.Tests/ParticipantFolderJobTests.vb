@@ -188,4 +188,13 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({"Healthy eating"}, summary.PrtGeTopicListItems.Cast(Of PrtGeTopicListItem)().Select(Function(t) t.Description))
     End Sub
 
+    ''' <summary>P2 Open Participant Folder (011 frmParticipantFolder): the shipped participants are loaded with their data
+    ''' and their WIC category, which the folder's load shows in the participant list.</summary>
+    <Fact>
+    Public Sub TheShippedParticipantsOpenWithTheirData()
+        Dim participants = {"W0000101", "W0000102"}.Select(Function(id) Instance.ParticipantServicesAgent().GetParticipantWithAlerts(id))
+
+        Assert.Equal({"Ana Rivera 4 Oak Road Pregnant", "Lee Moss 9 Pine Lane Pregnant"}, participants.Select(Function(p) p.Member.FirstName & " " & p.Member.LastName & " " & p.Household.Address & " " & ParticipantUtils.GetWicStatusDescription(p.Member.WicStatusCode)))
+    End Sub
+
 End Class
