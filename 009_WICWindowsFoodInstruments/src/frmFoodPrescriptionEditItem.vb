@@ -222,7 +222,10 @@ Public Class frmFoodPrescriptionEditItem
         With lstReason
             .ValueMember = "Reason"
             .DisplayMember = "Reason"
+            ' The list shows the reasons and takes no selection (SelectionMode.None): binding selects a row under Mono.
+            .SelectionMode = SelectionMode.One
             .DataSource = specRXReasons
+            .SelectionMode = SelectionMode.None
         End With
     End Sub
     ''' <summary>

@@ -53,4 +53,22 @@ Public Class DefaultPrescriptionTests
         Assert.Equal(15, DefaultPackage(WIC.Common.Enums.WicStatusCode.Pregnant))
     End Sub
 
+    ''' <summary>
+    ''' F1 Food Prescription > Add > Use Default > a milk row > Edit Food Item (009 frmFoodPrescriptionEditItem): the row
+    ''' carries the default's special prescription, whose reasons the window binds to its list that takes no selection;
+    ''' the window opens with the row's quantity and takes a changed one.
+    ''' </summary>
+    <Fact>
+    Public Sub AMilkRowOpensInTheEditWindowAndTakesAChangedQuantity()
+        Dim input As New CalculatorInputData(WIC.Common.Enums.WicStatusCode.Child, Today.AddYears(-2), Today, "4", False, False)
+        input.LoadFoodLimits()
+        Dim calculator As New FoodItemCalculator2(input, 101, 0, False)
+
+        Using window As New frmFoodPrescriptionEditItem(calculator, New WIC.FoodInstruments.FoodInfo().GetFoodItem(101), Nothing, calculator.MaxQty, New WIC.FoodInstruments.SpecialRXInfo(), Today, Today.AddMonths(6), Nothing)
+            Assert.Equal(calculator.MaxQty, window.Qty)
+            window.Qty = calculator.MinQty
+            Assert.Equal(calculator.MinQty, window.Qty)
+        End Using
+    End Sub
+
 End Class
