@@ -102,4 +102,14 @@ Public Class EbtAccountJobTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' F5 Benefit Management > Resolve EBT Issuances... at an online clinic (011 IssueChecks after a failed EBT send): the
+    ''' agent reads the participant service's answer as the return code (a household without an EBT account: ProcedureError,
+    ''' "No account/EDA found"); it read an XML document and ended in 'Conversion from string ... to type Integer'.
+    ''' </summary>
+    <Fact>
+    Public Sub ResolvingTheEbtIssuancesOfAHouseholdWithoutAnAccountAnswersItsReturnCode()
+        Assert.Equal(WIC.Common.Utilities.EBTIssuanceReturnCode.ProcedureError, WIC.ServiceAgents.Instance.ParticipantServicesAgent().ResolveEBTPendting("30000009", "012", "010"))
+    End Sub
+
 End Class
