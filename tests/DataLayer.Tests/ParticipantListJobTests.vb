@@ -114,4 +114,17 @@ Public Class ParticipantListJobTests
         Assert.Equal({"90000072"}, locked.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("HouseholdId"))).Where(Function(h) h.StartsWith("9000007")).ToArray())
     End Sub
 
+    ''' <summary>Show Details (030 frmParticipantList.DisplayDetails): the Cert Eff Date of a participant whose category
+    ''' changed within her certification (a pseudo certification of the same start date) is that of the certification's
+    ''' start (uspGetCertEffectiveDateForPsuedoCert, which the VOC registration's details stopped on).</summary>
+    <Fact>
+    Public Sub ThePseudoCertificationsEffectiveDateIsThatOfItsCertificationsStart()
+        AddMember("90000021", "90000021", "Vance", "Mia", "06/15/2025", "C")
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTWICSTATUS) VALUES (9021, '90000021', '2026-06-01', '2026-06-01', '2026-06-15', 'I')")
+        helper.ExecuteNonQuery("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTWICSTATUS) VALUES (9022, '90000021', '2026-06-01', '2026-06-15', '2027-05-31', 'C')")
+
+        Assert.Equal(#6/1/2026#, Instance.ParticipantServicesAgent().GetCertEffectiveDateForPsuedoCert("90000021", Date.MinValue))
+    End Sub
+
 End Class
