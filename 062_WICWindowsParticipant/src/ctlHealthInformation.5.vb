@@ -211,7 +211,7 @@ Partial Public Class ctlHealthInformation
         Me.lblFoodPkg3VerifiedChild.Appearance = appearance40
         Me.lblFoodPkg3VerifiedChild.Location = New System.Drawing.Point(444, 17)
         Me.lblFoodPkg3VerifiedChild.Name = "lblFoodPkg3VerifiedChild"
-        Me.lblFoodPkg3VerifiedChild.Size = New System.Drawing.Size(185, 13)
+        Me.lblFoodPkg3VerifiedChild.Size = New System.Drawing.Size(185, 14)
         Me.lblFoodPkg3VerifiedChild.TabIndex = 0
         Me.lblFoodPkg3VerifiedChild.Text = "Date Food Package III Verified"
         Me.chkRequiresFoodPkg3Child.BackColor = System.Drawing.Color.Transparent
@@ -223,13 +223,13 @@ Partial Public Class ctlHealthInformation
         Me.chkRequiresFoodPkg3Child.Text = "Requires Food Package III"
         Me.lblBreastfeedStartDate.Location = New System.Drawing.Point(444, 75)
         Me.lblBreastfeedStartDate.Name = "lblBreastfeedStartDate"
-        Me.lblBreastfeedStartDate.Size = New System.Drawing.Size(185, 13)
+        Me.lblBreastfeedStartDate.Size = New System.Drawing.Size(185, 14)
         Me.lblBreastfeedStartDate.TabIndex = 4
         Me.lblBreastfeedStartDate.Text = "Date Breastfeeding Began"
         Me.lblBreastfeedStartDate.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblDateSolidsWereIntroduced.Location = New System.Drawing.Point(444, 162)
         Me.lblDateSolidsWereIntroduced.Name = "lblDateSolidsWereIntroduced"
-        Me.lblDateSolidsWereIntroduced.Size = New System.Drawing.Size(185, 13)
+        Me.lblDateSolidsWereIntroduced.Size = New System.Drawing.Size(185, 14)
         Me.lblDateSolidsWereIntroduced.TabIndex = WICMotherMinimumAge
         Me.lblDateSolidsWereIntroduced.Text = "Date Solids Were Introduced"
         Me.lblDateSolidsWereIntroduced.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -285,7 +285,7 @@ Partial Public Class ctlHealthInformation
         Me.chkBreastfeedingNow.Text = "Breastfeeding Now"
         Me.lblDateSupplementalFeedingBegan.Location = New System.Drawing.Point(444, 133)
         Me.lblDateSupplementalFeedingBegan.Name = "lblDateSupplementalFeedingBegan"
-        Me.lblDateSupplementalFeedingBegan.Size = New System.Drawing.Size(185, 13)
+        Me.lblDateSupplementalFeedingBegan.Size = New System.Drawing.Size(185, 14)
         Me.lblDateSupplementalFeedingBegan.TabIndex = 8
         Me.lblDateSupplementalFeedingBegan.Text = "Date Supplemental Feeding Began"
         Me.lblDateSupplementalFeedingBegan.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -298,7 +298,7 @@ Partial Public Class ctlHealthInformation
         Me.lblBreastfeedReasonsStopped.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblBreastfeedEndDate.Location = New System.Drawing.Point(444, 104)
         Me.lblBreastfeedEndDate.Name = "lblBreastfeedEndDate"
-        Me.lblBreastfeedEndDate.Size = New System.Drawing.Size(185, 13)
+        Me.lblBreastfeedEndDate.Size = New System.Drawing.Size(185, 14)
         Me.lblBreastfeedEndDate.TabIndex = 6
         Me.lblBreastfeedEndDate.Text = "Date Breastfeeding Ended"
         Me.lblBreastfeedEndDate.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -311,7 +311,7 @@ Partial Public Class ctlHealthInformation
         Me.lblBreastfeedAmount.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblDateBreastfeedingVerified.Location = New System.Drawing.Point(444, 46)
         Me.lblDateBreastfeedingVerified.Name = "lblDateBreastfeedingVerified"
-        Me.lblDateBreastfeedingVerified.Size = New System.Drawing.Size(185, 13)
+        Me.lblDateBreastfeedingVerified.Size = New System.Drawing.Size(185, 14)
         Me.lblDateBreastfeedingVerified.TabIndex = 2
         Me.lblDateBreastfeedingVerified.Text = "Date Breastfeeding Verified"
         Me.lblDateBreastfeedingVerified.TextAlign = System.Drawing.ContentAlignment.MiddleRight
