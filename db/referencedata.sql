@@ -2124,12 +2124,14 @@ INSERT OR IGNORE INTO INVENTORYLOCATION (INVENTORYLOCATIONID, LOCATIONID, NAME, 
 INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE, AUTHORIZEDREPNAME) SELECT 'H0000101', 'W0000101', 'Rivera', 'Ana', 'M', '50000001', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'Luis Rivera';
 INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE) SELECT 'H0000102', 'W0000102', 'Moss', 'Lee', NULL, '50000002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day');
 -- D3 the participants of those lists, of the Central Clinic (the food distribution reports give their redemptions by
--- agency and clinic), two pregnant women (P2: the folder shows the WIC category, which it looks up by WICSTATUS).
-INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER, WICSTATUS) VALUES ('W0000101', 'H0000101', '010', '011', 'Rivera', 'Ana', 'M', '1994-03-08', 'F', 'P'), ('W0000102', 'H0000102', '010', '011', 'Moss', 'Lee', NULL, '1998-09-21', 'F', 'P');
--- Their households (a participant's save reads the member's household: Y6 resolving a potential duplicate ends one).
-INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, STATECD, ZIPCODE, COUNTYCD, LEGALMUNICIPALITYID, LOCALMUNICIPALITYID, MAILADDRESS, MAILCITY, MAILSTATE, MAILZIP, HOMELESS, MIGRANT, AUTHREPLASTNAME, AUTHREPFIRSTNAME) VALUES
-    ('H0000101', '4 Oak Road', 'ZZ', '990010000', '001', '0001', '0001', '4 Oak Road', 'Capital City', 'ZZ', '990010000', 'N', 'N', 'Rivera', 'Luis'),
-    ('H0000102', '9 Pine Lane', 'ZZ', '990020000', '001', '0001', '0001', '9 Pine Lane', 'Capital City', 'ZZ', '990020000', 'N', 'N', 'Moss', 'Lee');
+-- agency and clinic), two pregnant women registered by clinic1 (P2: the folder shows the WIC category, which it looks up
+-- by WICSTATUS, and the demographics page asks for her staff member, race, identity and residency proofs).
+INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER, WICSTATUS, USERID, APPLICATIONDATE, RACEETHNICITY, IDENTIFICATIONPROOF, RESIDENCYPROOF, TERMINATED, HIGHRISK, ISSUANCEFREQUENCY) VALUES ('W0000101', 'H0000101', '010', '011', 'Rivera', 'Ana', 'M', '1994-03-08', 'F', 'P', 'clinic1', '2024-01-01', '1', '1', '1', 'N', 'N', '1'), ('W0000102', 'H0000102', '010', '011', 'Moss', 'Lee', NULL, '1998-09-21', 'F', 'P', 'clinic1', '2024-01-01', '1', '1', '1', 'N', 'N', '1');
+-- Their households (a participant's save reads the member's household: Y6 resolving a potential duplicate ends one; P2
+-- the demographics page asks for the household's language and how it heard about WIC).
+INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, STATECD, ZIPCODE, COUNTYCD, LEGALMUNICIPALITYID, LOCALMUNICIPALITYID, MAILADDRESS, MAILCITY, MAILSTATE, MAILZIP, HOMELESS, MIGRANT, AUTHREPLASTNAME, AUTHREPFIRSTNAME, HOWHEARDABOUTWIC, HOUSEHOLDSIZE, LANGUAGE1, LANGUAGE1READ, LANGUAGE1SPOKEN, LANGUAGEPREFERENCE, INTERPRETERNEEDED) VALUES
+    ('H0000101', '4 Oak Road', 'ZZ', '990010000', '001', '0001', '0001', '4 Oak Road', 'Capital City', 'ZZ', '990010000', 'N', 'N', 'Rivera', 'Luis', '1', 2, 'E', 'Y', 'Y', 'E', 'N'),
+    ('H0000102', '9 Pine Lane', 'ZZ', '990020000', '001', '0001', '0001', '9 Pine Lane', 'Capital City', 'ZZ', '990020000', 'N', 'N', 'Moss', 'Lee', '1', 1, 'E', 'Y', 'Y', 'E', 'N');
 -- D1 the food instruments of those lists, issued by serial number, and their items (001 frmRedemption redeems them at
 -- the counter: milk and cereal by the package, fruits and vegetables in cents of cash value), and the UPCs and PLUs the
 -- counter takes for them (EbtAuthorizedUpc: a UPC's item, price and package; PLU 4011 is weighed and priced from the
