@@ -2210,14 +2210,18 @@ INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('REBATEAGREEMENT', 1), 
 -- each UPC a vendor every 12 days, 5 to 70 days before the database's making (040 Manage UPC MAR's Recalculate works the
 -- MARs out from the last 90 days, EBT Redemption Data lists them by business day). The UPCs carry the EBT category and
 -- subcategory of their item, as the approved product list gives them (the MAR is worked out for such UPCs only).
-UPDATE EbtAuthorizedUpc SET FOODCATEGORYCD = '01', FOODSUBCATEGORYCD = '000' WHERE UpcCd = '11110000201';
-UPDATE EbtAuthorizedUpc SET FOODCATEGORYCD = '02', FOODSUBCATEGORYCD = '000' WHERE UpcCd = '11110000202';
+-- V8 Override MAR Prices lists a peer group's UPCs by EBT category and subcategory other than the broadband '000', and shows
+-- each one's MAR calculation method by its name (EBTMARCalcMethod): the milk and cereal UPCs' own subcategories, and their method.
+INSERT INTO EBTFOODCATSUBCATEGORY (FOODCATEGORYCD, FOODSUBCATEGORYCD, FOODCATDESCRIPTION, FOODSUBCATDESCRIPTION, UNITOFMEASURECD, SUBCATSHORTDESCRIPTION, Active, CREATEUSERID, CREATEDTTM) VALUES ('01', '001', 'Milk', 'Whole milk', 'GAL', 'Whole milk', 'Y', 'setup', '2024-01-01'), ('02', '001', 'Cereal', 'Breakfast cereal', 'OZ', 'Cereal', 'Y', 'setup', '2024-01-01'), ('03', '001', 'Infant formula', 'Milk-based formula', 'OZ', 'Formula', 'Y', 'setup', '2024-01-01');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('EBTMARCalcMethod', '1', 'Product, else category', 1, 'Y', 'Y', 'N'), ('EBTMARCalcMethod', '2', 'Product only', 2, 'Y', 'Y', 'N'), ('EBTMARCalcMethod', '3', 'Category/subcategory only', 3, 'Y', 'Y', 'N');
+UPDATE EbtAuthorizedUpc SET FOODCATEGORYCD = '01', FOODSUBCATEGORYCD = '001', MARCALCMETHOD = '1' WHERE UpcCd = '11110000201';
+UPDATE EbtAuthorizedUpc SET FOODCATEGORYCD = '02', FOODSUBCATEGORYCD = '001', MARCALCMETHOD = '1' WHERE UpcCd = '11110000202';
 INSERT INTO FOODINSTRUMENTITEMREDEEMED (REDEEMEDITEMID, FOODINSTRUMENTID, DISTRIBUTIONITEMID, REDEEMEDQUANTITY, UPCCD, UPCPACKAGESIZEUNITS, CARDNUMBER, PURCHASEDATE, PAIDAMOUNT, CLAIMAMOUNT, TRANSACTIONCODE, VENDORID, FOODCATEGORYCD, FOODSUBCATEGORYCD, BusinessDay, FILENAME, CREATEUSERID, CREATEDTTM)
 WITH RECURSIVE d(n) AS (SELECT 0 UNION ALL SELECT n + 1 FROM d WHERE n < 5)
 SELECT 80001 + v.k * 12 + u.k * 6 + n, 0, u.item, 1, u.upc, 1, printf('600900000000%04d', v.k * 10 + n),
     strftime('%Y-%m-%d %H:%M:%S.000', 'now', 'start of day', '-' || (5 + 12 * n + 2 * v.k + u.k) || ' days', '+' || (9 + n) || ' hours'),
     u.price + v.k * 0.10 + ((n * 3 + v.k) % 5) * 0.10 - CASE WHEN (n + v.k) % 4 = 3 THEN 0.20 ELSE 0 END, u.price + v.k * 0.10 + ((n * 3 + v.k) % 5) * 0.10,
-    '305', '0000' || v.id, u.cat, '000', strftime('%Y-%m-%d 00:00:00.000', 'now', '-' || (5 + 12 * n + 2 * v.k + u.k) || ' days'),
+    '305', '0000' || v.id, u.cat, '001', strftime('%Y-%m-%d 00:00:00.000', 'now', '-' || (5 + 12 * n + 2 * v.k + u.k) || ' days'),
     'WICREDEEM' || strftime('%Y%m%d', 'now', '-' || (5 + 12 * n + 2 * v.k + u.k) || ' days') || '.txt', 'BATCHUSER', strftime('%Y-%m-%d 00:00:00.000', 'now')
 FROM d, (SELECT 0 AS k, '101' AS id UNION ALL SELECT 1, '102' UNION ALL SELECT 2, '103') v,
     (SELECT 0 AS k, '11110000201' AS upc, 201 AS item, '01' AS cat, 3.29 AS price UNION ALL SELECT 1, '11110000202', 202, '02', 2.89) u;

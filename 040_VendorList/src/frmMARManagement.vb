@@ -227,8 +227,8 @@ Public Class frmMARManagement
     Private Sub miOverrideMARs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miOverrideMARs.Click
         Dim frmOverride As frmMAROverride = Nothing
         Try
-            ' Opening the dialog needs the combined Read and Create level for MarOverride.
-            If ApplicationManager.CurrentStaffMember.HasPermission(CType(AccessLevelTypeEnum.Read + AccessLevelTypeEnum.Create, AccessLevelTypeEnum), FeatureTypeEnum.MarOverride) Then
+            ' Opening the dialog needs the Create level (which holds Read) for MarOverride.
+            If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Create, FeatureTypeEnum.MarOverride) Then
                 frmOverride = New frmMAROverride(Me.Icon)
                 frmOverride.ShowDialog()
             Else
@@ -249,7 +249,7 @@ Public Class frmMARManagement
     Private Sub miApproveNewMARs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miApproveNewMARs.Click
         Dim frmApprovals As frmMARApproval = Nothing
         Try
-            If ApplicationManager.CurrentStaffMember.HasPermission(CType(AccessLevelTypeEnum.Read + AccessLevelTypeEnum.Create, AccessLevelTypeEnum), FeatureTypeEnum.MarApproval) Then
+            If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Create, FeatureTypeEnum.MarApproval) Then
                 frmApprovals = New frmMARApproval(Me.Icon)
                 frmApprovals.ShowDialog()
             Else
@@ -268,7 +268,7 @@ Public Class frmMARManagement
     Private Sub miSetInitialMarValues_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miSetInitialMarValues.Click
         Dim frmSetInitialValues As frmMARSetInitialValues = Nothing
         Try
-            If ApplicationManager.CurrentStaffMember.HasPermission(CType(AccessLevelTypeEnum.Read + AccessLevelTypeEnum.Create, AccessLevelTypeEnum), FeatureTypeEnum.MarInitialValues) Then
+            If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Create, FeatureTypeEnum.MarInitialValues) Then
                 frmSetInitialValues = New frmMARSetInitialValues(Me.Icon)
                 frmSetInitialValues.ShowDialog()
             Else
@@ -287,7 +287,7 @@ Public Class frmMARManagement
     Private Sub miMARCalcMethod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miMARCalcMethod.Click
         Dim frmApprovals As frmMARCalculationMethod = Nothing
         Try
-            If ApplicationManager.CurrentStaffMember.HasPermission(CType(AccessLevelTypeEnum.Read + AccessLevelTypeEnum.Create, AccessLevelTypeEnum), FeatureTypeEnum.MarCalculationMethod) Then
+            If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Create, FeatureTypeEnum.MarCalculationMethod) Then
                 frmApprovals = New frmMARCalculationMethod(Me.Icon)
                 frmApprovals.ShowDialog()
             Else

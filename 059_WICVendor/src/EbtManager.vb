@@ -253,7 +253,7 @@ Public Class EBTMAROverride
     ''' Adds one row for each authorized product of the peer group, oldest activation first:
     ''' its category and subcategory, description, quantity and unit, the MAR in force now
     ''' (CurrentMAR, with its category MAR) and the one before it (PreviousMAR), 0 where there
-    ''' is none, and the product's MAR calculation method. onlyZeroValues keeps the products
+    ''' is none, and the name of the product's MAR calculation method. onlyZeroValues keeps the products
     ''' with no MAR above zero; onlyActivatedInPeriod keeps those whose StartDate falls
     ''' between startDate and endDate.
     ''' </summary>
@@ -265,7 +265,7 @@ Public Class EBTMAROverride
         sql.Append("       UPC.UPCDESCRIPTION AS UPCDescription, UPC.QUANTITY AS Quantity, UPC.UNITOFMEASURECD AS UnitOfMeasureCD, " & vbNewLine)
         sql.Append("       ISNULL(CUR.MARUPC, 0) AS CurrentMAR, ISNULL(PRV.MARUPC, 0) AS PreviousMAR, " & vbNewLine)
         sql.Append("       ISNULL(CUR.MARCATSUBCAT, 0) AS CategoryMAR, 0 AS AveragePrice, 0 AS StandardDev, " & vbNewLine)
-        sql.Append("       ' ' AS Flag, UPC.MARCALCMETHOD AS CalculationMethod " & vbNewLine)
+        sql.Append("       ' ' AS Flag, (SELECT D.DESCRIPTION FROM dbo.REFERENCEDICTIONARY D WHERE D.CATEGORY = 'EBTMARCalcMethod' AND D.EXTERNALID = UPC.MARCALCMETHOD) AS CalculationMethod " & vbNewLine)
         sql.Append("FROM dbo.EBTAUTHORIZEDUPC UPC " & vbNewLine)
         sql.Append("JOIN dbo.PEERGROUP PG ON PG.PEERGROUP = @PeerGroup " & vbNewLine)
         sql.Append("LEFT JOIN dbo.EBTFOODCATSUBCATEGORY CS ON CS.FOODCATEGORYCD = UPC.FOODCATEGORYCD " & vbNewLine)

@@ -426,6 +426,35 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(4.41D, CDec(central.ExecuteScalar("SELECT MARUPC FROM EBTMAR WHERE PEERGROUP = 1 AND UPCCD = '4011'")))
     End Sub
 
+    ''' <summary>
+    ''' V8: Override MAR Prices lists a peer group's UPC with its calculation method's name, and a MAR saved for it waiting
+    ''' at 1/1/2099 (as a recalculation beyond the tolerance leaves it) is listed for approval and, approved, comes into force.
+    ''' </summary>
+    <Fact>
+    Public Sub AnOverriddenMarWaitingForApprovalComesIntoForceWhenApproved()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO EBTAUTHORIZEDUPC (UPCCD, STATECD, QUANTITY, ALLOWABLE, STARTDATE, ENDDATE, FOODCATEGORYCD, FOODSUBCATEGORYCD, MARCALCMETHOD) VALUES ('000000007701', 'ST', 1, 'Y', '2020-01-01', '2099-01-01', '01', '001', '2')")
+        Dim override As New dsEBTMAROverride()
+        override.ReadXml(New IO.StringReader(ServiceInstance.VendorServices().LoadMAROverride("1", False)))
+        Assert.Equal("Product only", override.MAROverride.FindByPeerGroupUPC(1, 7701).CalculationMethod)
+
+        Dim mar As New EBTMAR(New dsEBTMAR())
+        mar.AddNewEBTMARRow(1, 7701, "01", "001", #1/1/2099#, 5.5D, 0D, Now, "2")
+        Dim xml As String = Nothing
+        Call New WIC.Common.DataSetTranslator().WriteXMLResponse(mar.DataSet, xml, "", "")
+        ServiceInstance.VendorServices().SaveNewMARs(xml, True)
+        Dim approvals As New dsEBTMARApproval()
+        approvals.ReadXml(New IO.StringReader(ServiceInstance.VendorServices().GetMARApprovals()))
+        Dim pending = approvals.MARApproval.Single(Function(r) r.UPCCD = "7701")
+        Assert.Equal(5.5D, pending.NewMAR)
+        pending.Approved = "Approve"
+        xml = Nothing
+        Call New WIC.Common.DataSetTranslator().WriteXMLResponse(approvals, xml, "", "")
+        ServiceInstance.VendorServices().SaveMARApprovals(xml)
+
+        Assert.Equal(5.5D, CDec(central.ExecuteScalar("SELECT MARUPC FROM EBTMAR WHERE PEERGROUP = 1 AND UPCCD = '7701' AND ACTIVEDATE <= GETDATE()")))
+    End Sub
+
     ''' <summary>V13: Manage Web Access opened with no vendor listed (a new online applicant) takes the next applicant id,
     ''' the first one where there is none yet.</summary>
     <Fact>

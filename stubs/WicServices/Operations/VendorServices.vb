@@ -6,7 +6,8 @@
 ' Data picks from and its search of the EBT processor's redemptions (FOODINSTRUMENTITEMREDEEMED, by business day), the vendor
 ' file sent to the processor (041's export), the retail items (064 frmManageRetailItems), the vendors' above-50% flags (064 frmAbove50PercentVendors)
 ' the vendor's violations the Event Log's violation alert check reads (036 ctlEvents.CheckViolationAlert) and the settings
-' of the UPC MAR calculation and its Recalculate (040 frmMARManagement, by 059's EBTMARVariables and EBTMAR).
+' of the UPC MAR calculation and its Recalculate (040 frmMARManagement, by 059's EBTMARVariables and EBTMAR), the MARs
+' overridden (frmMAROverride, by EBTMAROverride and EBTMAR) and those waiting for approval (frmMARApproval, by EBTMARApproval).
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -78,6 +79,56 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function CalculateEBTMAR(ByVal overrideInterval As Boolean) As String
             Call New WIC.Vendor.EBTMAR(New WIC.Vendor.dsEBTMAR()).CalculateMARs(overrideInterval)
             Return String.Empty
+        End Function
+
+        ''' <summary>The UPC MARs of a peer group to override (040 frmMAROverride), by 059's EBTMAROverride: each authorized
+        ''' product with its MAR in force and the one before (only those with none when bOnlyZeroValues); as the XML the window reads into dsEBTMAROverride.</summary>
+        Public Function LoadMAROverride(ByVal peerGroup As String, ByVal bOnlyZeroValues As Boolean) As String
+            Dim override As New WIC.Vendor.EBTMAROverride(New WIC.Vendor.dsEBTMAROverride())
+            override.LoadMAROverride(Today, Today, peerGroup, bOnlyZeroValues, False)
+            Return override.DataSet.GetXml()
+        End Function
+
+        ''' <summary>The MARs overridden (040 frmMAROverride sends dsEBTMAR's new rows flagged I with their effective date),
+        ''' saved by 059's EBTMAR; the data set saved, as XML.</summary>
+        Public Function SaveNewMARs(ByVal dsXML As String, ByVal returnCurrentMars As Boolean) As String
+            Dim data As New WIC.Vendor.dsEBTMAR()
+            data.ReadXml(New IO.StringReader(dsXML))
+            Call New WIC.Vendor.EBTMAR(data).SaveNewMARs()
+            Return data.GetXml()
+        End Function
+
+        ''' <summary>
+        ''' The new MARs waiting for approval (040 frmMARApproval): the rows EBTMAR keeps at 1/1/2099 for a peer group and
+        ''' UPC, with the product, its MAR in force and the change; as the XML the window reads into dsEBTMARApproval.
+        ''' </summary>
+        Public Function GetMARApprovals() As String
+            Dim data As New WIC.Vendor.dsEBTMARApproval()
+            Try
+                DBHelper.FillTable("SELECT F.PEERGROUP AS PeerGroup, F.CAT AS Cat, F.SUBCAT AS Subcat, CS.FOODSUBCATDESCRIPTION AS SubcategoryDesc, F.UPCCD AS UPCCD, " &
+                    "UPC.QUANTITY AS Quantity, UPC.UNITOFMEASURECD AS UOM, UPC.UPCDESCRIPTION AS UPCDescription, ISNULL(CUR.MARUPC, 0) AS CurrentMAR, F.MARUPC AS NewMAR, " &
+                    "CASE WHEN ISNULL(CUR.MARUPC, 0) = 0 THEN '' ELSE CONVERT(varchar(20), CONVERT(int, ROUND((F.MARUPC - CUR.MARUPC) * 100 / CUR.MARUPC, 0))) + '%' END AS PctChange, " &
+                    "F.MARCATSUBCAT AS CategoryMAR, 0 AS AveragePrice, '' AS Approved, PG.DESCRIPTION AS PeerGroupName " &
+                    "FROM EBTMAR F JOIN PEERGROUP PG ON PG.PEERGROUP = F.PEERGROUP " &
+                    "LEFT JOIN EBTAUTHORIZEDUPC UPC ON CONVERT(bigint, UPC.UPCCD) = CONVERT(bigint, F.UPCCD) " &
+                    "LEFT JOIN EBTFOODCATSUBCATEGORY CS ON CS.FOODCATEGORYCD = F.CAT AND CS.FOODSUBCATEGORYCD = F.SUBCAT " &
+                    "LEFT JOIN EBTMAR CUR ON CUR.PEERGROUP = F.PEERGROUP AND CUR.UPCCD = F.UPCCD AND CUR.ACTIVEDATE = (SELECT MAX(M.ACTIVEDATE) FROM EBTMAR M " &
+                    "WHERE M.PEERGROUP = F.PEERGROUP AND M.UPCCD = F.UPCCD AND M.ACTIVEDATE <= GETDATE()) " &
+                    "WHERE F.ACTIVEDATE = CONVERT(datetime, '1/1/2099') ORDER BY F.PEERGROUP, F.CAT, F.SUBCAT, F.UPCCD", data.Tables("MARApproval"))
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return data.GetXml()
+        End Function
+
+        ''' <summary>The MARs approved or denied (040 frmMARApproval sends the whole dsEBTMARApproval), by 059's EBTMARApproval:
+        ''' an approved one comes into force today, a denied one is dropped; the rows left, as the XML the window reads back.</summary>
+        Public Function SaveMARApprovals(ByVal dsXML As String) As String
+            Dim data As New WIC.Vendor.dsEBTMARApproval()
+            data.ReadXml(New IO.StringReader(dsXML))
+            Dim approval As New WIC.Vendor.EBTMARApproval(data)
+            approval.SaveMARApproval()
+            Return approval.DataSet.GetXml()
         End Function
 
         ''' <summary>
