@@ -193,7 +193,16 @@ Friend Module TSql
                     Case "."c : r.Add(New Tok(TK.Dot, "."))
                     Case Else
                         Dim two As String = c & nx
-                        If {"<>", "!=", "<=", ">=", "||", "!<", "!>", "+=", "-="}.Contains(two) Then
+                        Dim k As Integer = r.Count - 1
+                        While k >= 0 AndAlso r(k).Kind = TK.Space
+                            k -= 1
+                        End While
+                        Dim apart As String = If(k >= 0 AndAlso r(k).Kind = TK.Op, r(k).Text & c, "")
+                        If {"<>", "<=", ">="}.Contains(apart) Then
+                            ' A comparison written apart ("> =", 049 ObligationValueForOutstandingFIsIssued) is one operator to SQL Server.
+                            r.RemoveRange(k, r.Count - k)
+                            r.Add(New Tok(TK.Op, apart))
+                        ElseIf {"<>", "!=", "<=", ">=", "||", "!<", "!>", "+=", "-="}.Contains(two) Then
                             j = i + 2
                             r.Add(New Tok(TK.Op, If(two = "!<", ">=", If(two = "!>", "<=", two))))
                         Else

@@ -122,4 +122,21 @@ Public Class FinancialReportJobTests
         Assert.Equal("State Total 2 55 1 30 1", String.Join(" ", row("RptLocation"), row("CountFIIssued"), CDbl(row("SumObligationAmt")), row("CountFIRedeemed"), CDbl(row("SumRedeemedAmt")), row("CountFIDeobligated")))
     End Sub
 
+    ''' <summary>
+    ''' Fm4: the obligation value of the fiscal year's outstanding instruments (049 ObligationValueForOutstandingFIsIssued,
+    ''' by state) counts a month's unpaid, unexpired instrument as issued, pending and outstanding with its obligation.
+    ''' </summary>
+    <Fact>
+    Public Sub TheObligationValueCountsTheMonthsOutstandingInstrument()
+        Dim db = mServices.NewCentralHelper()
+        db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE) VALUES (70801, 'W0000101', '010', '011', 'C', '2030-11-01', '203011')")
+        db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, FOODINSTRUMENTTYPE, OBLIGATIONAMT, EXPIRATIONDATE) VALUES (70801, 70801, '0', '10079', 25, '2099-12-31')")
+        Dim data As New WIC.Reporting.ReportData()
+        Dim xml As String = ServiceInstance.FinancialServices().GetObligationValueForOutstandingFIsIssued(WIC.Common.InvokedFromTypeEnum.UserInterface, "2031", WIC.Common.StateOfficeReportEnum.State, "", "", "State WIC Office")
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(xml, CType(data, Object))
+
+        Dim row As DataRow = data.GetReportData().Tables("OblValueOutstanding_ttx").Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("ParticipationDate")) = "203011")
+        Assert.Equal("State Total#ZZZ 1 1 1 25", String.Join(" ", row("RptLocation"), row("CumCountFIIssued"), row("CumCountFIPending"), row("CumCountFIOutstanding"), CDbl(row("CumSumObligationAmtOutstanding"))))
+    End Sub
+
 End Class

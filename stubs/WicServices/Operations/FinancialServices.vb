@@ -5,7 +5,8 @@
 ' invoice's and its cover letter's report data (049 RptRebateInvoice) in two calls joined by the invoice table's name;
 ' the FNS-798 workbook's queries (049 FinancialManager.GetDataset) as text; the supplier rebate report (049 SupplierRebate);
 ' the fund management summary (049 FundMgmtSummary) of a federal fiscal year and natural account; the food obligations and
-' expenditures of a month (049 FoodObligationsExpenditures).
+' expenditures of a month (049 FoodObligationsExpenditures); the obligation value of the fiscal year's outstanding
+' instruments (049 ObligationValueForOutstandingFIsIssued) and the close-out summary of a month (049 WICCloseoutSummary).
 
 Imports WIC.FinancialManagement
 
@@ -103,6 +104,16 @@ Namespace Global.WicServicesStandIn.Operations
         ''' </summary>
         Public Function GetFoodObligationExpenditureReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal reportType As WIC.Common.StateOfficeReportEnum, ByVal AgencyId As String, ByVal ClinicId As String, ByVal reportHeading As String) As WIC.Reporting.ReportData
             Return New FoodObligationsExpenditures() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .ReportBy = reportType, .AgencyId = AgencyId, .ServiceSiteId = ClinicId, .ReportHeading = reportHeading}.GetReportData()
+        End Function
+
+        ''' <summary>The obligation value of the instruments issued and outstanding in the fiscal year, by clinic, agency or state.</summary>
+        Public Function GetObligationValueForOutstandingFIsIssued(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal fiscalYear As String, ByVal reportType As WIC.Common.StateOfficeReportEnum, ByVal AgencyId As String, ByVal ClinicId As String, ByVal reportHeading As String) As WIC.Reporting.ReportData
+            Return New ObligationValueForOutstandingFIsIssued() With {.InvokedFrom = invokedFrom, .FiscalYear = CInt(fiscalYear), .ReportBy = reportType, .AgencyId = AgencyId, .ServiceSiteId = ClinicId, .ReportHeading = reportHeading}.GetReportData()
+        End Function
+
+        ''' <summary>The close-out summary of the month (yyyymm) by clinic, agency and state (049 WICCloseoutSummary).</summary>
+        Public Function GetWICCloseoutSummaryReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal reportHeading As String) As WIC.Reporting.ReportData
+            Return New WICCloseoutSummary() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .ReportHeading = reportHeading}.GetReportData()
         End Function
 
         Private Shared Function Invoice(ByVal invoiceId As Integer, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String) As RptRebateInvoice
