@@ -358,6 +358,9 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
                     If t = "" OrElse Not Decimal.TryParse(t, NumberStyles.Number, CultureInfo.InvariantCulture, d) Then Return DBNull.Value
                     Select Case mEditAs
                         Case EditAsType.Integer, EditAsType.Int32, EditAsType.PositiveInteger
+                            ' A mask set after EditAs is the one used (the control then edits as the specified mask):
+                            ' its decimals are kept (040 frmMAROverride's "$nnn.nn" price).
+                            If mDecimals > 0 Then Return CDbl(d)
                             Return CInt(Math.Max(Math.Min(Decimal.Truncate(d), Integer.MaxValue), Integer.MinValue))
                         Case EditAsType.Decimal, EditAsType.Currency, EditAsType.Percent
                             Return d
