@@ -73,7 +73,7 @@ Public Class ReferenceUtilityJobTests
 
     <Fact>
     Public Sub ASubcategoryTypedIntoTheNewRowIsAddedOnceUnderTheCategoryWithTheNextNumber()
-        ' As the category/subcategory window (U1) adds one: a description typed into the grid's new row under 01 Milk.
+        ' As the category/subcategory window (U1) adds one: a description typed into the grid's new row under 01 Milk (after its 000 and 001).
         Using form As New WicRefUtil.frmCatSubcatMaint()
             form.Show()
             Dim grid As System.Windows.Forms.DataGridView = CType(form.GetType().GetProperty("dgvSubcategories", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), System.Windows.Forms.DataGridView)
@@ -82,7 +82,7 @@ Public Class ReferenceUtilityJobTests
             grid.CurrentCell = grid("SubcatDescription", 0)
 
             Dim added As IEnumerable(Of DataRow) = CType(grid.DataSource, DataView).Table.Select("Flag = 'I'")
-            Assert.Equal({"01 001 Milk, lowfat"}, added.Select(Function(row) row("Cat") & " " & row("Subcat") & " " & row("SubcatDescription")))
+            Assert.Equal({"01 002 Milk, lowfat"}, added.Select(Function(row) row("Cat") & " " & row("Subcat") & " " & row("SubcatDescription")))
         End Using
     End Sub
 
