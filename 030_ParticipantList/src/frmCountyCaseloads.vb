@@ -71,6 +71,14 @@ Namespace Global.WIC.Windows.CaseloadMgmt
 
             mCountyEstimates = New WIC.CaseloadMgmt.CountyEstimatedItems()
             xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.CaseLoadServices().GetCountyEstimates(fiscalYearId), CType(mCountyEstimates, DRALENIA.BPDS.BusinessObjectCollection))
+            ' The estimates hold the county code alone; the Name column shows the county's name.
+            Dim counties As New WIC.Utilities.Counties()
+            Call New WIC.LocalCache.LocalReferenceData().GetData(WIC.LocalCache.LocalReferenceData.TableEnum.Counties, WIC.Utilities.Mapping.CountyMapping.GetMappings, counties)
+            For Each county As WIC.Utilities.County In counties
+                For i As Integer = 0 To mCountyEstimates.Count - 1
+                    If mCountyEstimates(i).CountyCode = county.CountyCode Then mCountyEstimates(i).CountyName = county.Name
+                Next
+            Next
             mMunicipalityEstimates = New WIC.CaseloadMgmt.MunicipalityEstimatedItems()
             xmlTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.CaseLoadServices().GetMunicipalityEstimates(fiscalYearId), CType(mMunicipalityEstimates, DRALENIA.BPDS.BusinessObjectCollection))
 
