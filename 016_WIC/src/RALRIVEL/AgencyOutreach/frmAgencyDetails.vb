@@ -237,8 +237,8 @@ Namespace WIC.AgencyOutreach
 				txtCity.Text = mOutreachAgency.City.Trim
 				txtState.Text = mStateCode.Trim
 
-				' Zip is 9 characters in length
-				umeZip.Text = mOutreachAgency.ZipCode.Remove(5, 2)
+				' The list shows the ZIP as "99002 - 1234"; the box takes its digits alone.
+				umeZip.Text = mOutreachAgency.ZipCode.Replace(" - ", String.Empty)
 
 				' Keeps only the characters IsNumeric accepts, so "(123) 456-7890" becomes
 				' "1234567890" for the mask.

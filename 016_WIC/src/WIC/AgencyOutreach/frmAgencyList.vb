@@ -141,7 +141,7 @@ Partial Public Class frmAgencyList
                 'Set Telephone Format
                 If IsNumeric(objAgency.Telephone) Then objAgency.Telephone = CDbl(objAgency.Telephone).ToString(TelephoneFormat)
                 'Set Zip format
-                If IsNumeric(objAgency.ZipCode) Then objAgency.ZipCode = CDbl(objAgency.ZipCode).ToString(ZipFormat)
+                If IsNumeric(objAgency.ZipCode) AndAlso objAgency.ZipCode.Length = 9 Then objAgency.ZipCode = CDbl(objAgency.ZipCode).ToString(ZipFormat)
             Next
             'Sort the list
             mOutreachAgencies.Sort(OrganizationNameMappingColumn, SortDirection.Ascending)
@@ -247,7 +247,7 @@ Partial Public Class frmAgencyList
                         ' reformatted after every change.
                         If IsNumeric(objAgency.Telephone) Then objAgency.Telephone = CDbl(objAgency.Telephone).ToString(TelephoneFormat)
                         'Set Zip format
-                        If IsNumeric(objAgency.ZipCode) Then objAgency.ZipCode = CDbl(objAgency.ZipCode).ToString(ZipFormat)
+                        If IsNumeric(objAgency.ZipCode) AndAlso objAgency.ZipCode.Length = 9 Then objAgency.ZipCode = CDbl(objAgency.ZipCode).ToString(ZipFormat)
                     Next
                     'Clear the listview
                     lstOutreachAgencies.Sort(OrganizationNameMappingColumn, SortDirection.Ascending)
@@ -301,7 +301,7 @@ Partial Public Class frmAgencyList
                     For Each objAgency In lstOutreachAgencies
                         If IsNumeric(objAgency.Telephone) Then objAgency.Telephone = CDbl(objAgency.Telephone).ToString(TelephoneFormat)
                         'Set Zip format
-                        If IsNumeric(objAgency.ZipCode) Then objAgency.ZipCode = CDbl(objAgency.ZipCode).ToString(ZipFormat)
+                        If IsNumeric(objAgency.ZipCode) AndAlso objAgency.ZipCode.Length = 9 Then objAgency.ZipCode = CDbl(objAgency.ZipCode).ToString(ZipFormat)
                     Next
                     'Clear the listview
                     ClearDataGrid()

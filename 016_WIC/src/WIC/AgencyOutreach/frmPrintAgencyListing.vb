@@ -200,7 +200,7 @@ Partial Public Class frmPrintAgencyListing
                         ' "(555) 123 - 4567". Any other text is left as it is.
                         lAgancy.Telephone = CDbl(lAgancy.Telephone).ToString(TelephoneFormat)
                     End If
-                    If IsNumeric(lAgancy.ZipCode) Then
+                    If IsNumeric(lAgancy.ZipCode) AndAlso lAgancy.ZipCode.Length = 9 Then
                         ' A nine-digit ZIP such as 123456789 becomes "12345 - 6789".
                         lAgancy.ZipCode = CDbl(lAgancy.ZipCode).ToString(ZipFormat)
                     End If
