@@ -176,3 +176,27 @@ Public Class BreastfeedingEquipmentInventoryJobTests
     End Sub
 
 End Class
+
+''' <summary>
+''' P10 Record Replacement Item (025 frmRecordReplacementItem): the window offers the tracked breast pumps (class BF, sub
+''' class P) of GetProducts; the shipped pump, received as a replacement, joins the Central Clinic's consigned pumps.
+''' </summary>
+Public Class ReplacementItemJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub TheShippedPumpIsOfferedAndItsReplacementIsConsignedToTheClinic()
+        Dim manager As New InventoryManager
+        Dim pump = manager.GetProducts().Cast(Of ProductListItem)().Single(Function(p) p.ProductClass = "BF" AndAlso p.SubClass = "P" AndAlso p.IsTracked)
+
+        manager.SaveInventoryReplacement(Today, pump.ProductId, 1, "AM1003", pump.InventoryID, 2, "Replaces a cracked pump")
+
+        Assert.Contains("AM1003", manager.GetConsignedBreastpumpItems(2).Cast(Of ConsignedBreastpumpItem)().Select(Function(p) p.SerialNumber))
+    End Sub
+
+End Class
