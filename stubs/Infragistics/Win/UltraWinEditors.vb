@@ -288,6 +288,13 @@ Namespace Infragistics.Win.UltraWinEditors
             MyBase.OnLostFocus(e)
         End Sub
 
+        ''' <summary>Typed text is taken before the form's Validating handlers see the box (under Mono Validating comes
+        ''' before LostFocus: a base Value set there while the box was still empty cleared the units typed).</summary>
+        Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
+            If UserEdit Then ValidateEditText()
+            MyBase.OnValidating(e)
+        End Sub
+
         Protected Overrides Sub UpdateEditText()
             If mIsNull Then
                 If Text <> "" Then Text = ""
