@@ -58,6 +58,39 @@ Public Class EstimatedEligibleCaseloadJobTests
 
 End Class
 
+''' <summary>P9 County Caseload (030 frmCountyCaseloads: the fiscal year's county and municipality estimates, typed and saved).</summary>
+Public Class CountyCaseloadJobTests
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        server.UseAsLocalDatabase()
+    End Sub
+
+    <Fact>
+    Public Sub TheFiscalYearListsTheShippedCountiesAndMunicipalitiesAndKeepsTheEstimatesTyped()
+        Dim manager As New CaseLoadManager()
+        Dim counties = manager.GetCountyEstimates("2027")
+        Dim municipalities = manager.GetMunicipalityEstimates("2027")
+        Assert.Equal({"001", "002"}, counties.Cast(Of CountyEstimatedItem)().Select(Function(c) c.CountyCode).OrderBy(Function(c) c))
+        Assert.Equal({"0001", "0002"}, municipalities.Cast(Of MunicipalityEstimatedItem)().Select(Function(m) m.LegalMunicipalityCode).OrderBy(Function(m) m))
+
+        ' As the window's OK: the typed estimates, stamped with the user and the time.
+        For Each county As CountyEstimatedItem In counties
+            county.EstimatedEligiblesBalanceAmount = If(county.CountyCode = "001", 1200, 800) : county.AffirmativeActionScore = 2.5D
+            county.ModifyUserId = "CLINIC1" : county.ModifyDate = Now
+        Next
+        For Each municipality As MunicipalityEstimatedItem In municipalities
+            municipality.EstimatedEligiblesBalanceAmount = 700 : municipality.ModifyUserId = "CLINIC1" : municipality.ModifyDate = Now
+        Next
+        manager.SaveCountyMunicipalityCaseload(municipalities, counties)
+
+        Assert.Equal({1200, 800}, manager.GetCountyEstimates("2027").Cast(Of CountyEstimatedItem)().OrderBy(Function(c) c.CountyCode).Select(Function(c) c.EstimatedEligiblesBalanceAmount))
+        Assert.Equal(2.5D, manager.GetCountyEstimates("2027")(0).AffirmativeActionScore)
+        Assert.Equal({700, 700}, manager.GetMunicipalityEstimates("2027").Cast(Of MunicipalityEstimatedItem)().Select(Function(m) m.EstimatedEligiblesBalanceAmount))
+    End Sub
+
+End Class
+
 ''' <summary>P9 Assigned Caseload (060 frmAssignedCaseload: the clinics' assigned caseloads, ParticipantManager.GetClinicCaseLoadListItems).</summary>
 Public Class AssignedCaseloadJobTests
     Implements IClassFixture(Of StandInServer)
