@@ -3504,6 +3504,47 @@ CREATE TABLE CASELOADCOUNTENROLLMENT (
     AMOUNTBREASTFED varchar(1) NULL,
     PRIMARY KEY (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE)
 );
+
+-- PARTICIPANTFORMULA: 041 ParticipantFormula (the month end's formula issued by instrument); 044 the Summary Statistics
+-- Supplemental report's formula section and CaseLoadManager's formula counts
+CREATE TABLE PARTICIPANTFORMULA (
+    PARTICIPATIONCYM int NOT NULL,
+    STATEWICID varchar(8) NOT NULL,
+    PROGRAMCODE varchar(1) NULL,
+    DELIVERYSYSTEMTYPE varchar(1) NULL,
+    SERIALNO varchar(8) NULL,
+    FOODINSTRUMENTID int NOT NULL,
+    AGENCYID varchar(3) NULL,
+    SERVICESITEID varchar(3) NULL,
+    WICSTATUS varchar(1) NULL,
+    ISSUEDDATE datetime NULL,
+    PAIDDATE datetime NULL,
+    VOIDEDDATE datetime NULL,
+    REPORTEDSTOLENDATE datetime NULL,
+    REPORTEDLOSTDATE datetime NULL,
+    DISTRIBUTIONITEMID int NULL,
+    FOODPRESCRIPTIONITEM int NOT NULL,
+    ITEMQUANTITY int NULL,
+    FORMULATYPE varchar(1) NULL,
+    FORMULATIONBASE varchar(1) NULL,
+    FORMULATIONFORMAT varchar(1) NULL,
+    ISSUEDFORMULATIONUNITS decimal(18,2) NULL,
+    PROCESSNBR int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL
+);
+
+-- FORMULAPACKAGE: a formula format's package sizes (041 ParticipantFormula, 044 the Summary Statistics Supplemental
+-- report's formula section and CaseLoadManager's package counts)
+CREATE TABLE FORMULAPACKAGE (
+    FORMULATIONFORMAT varchar(1) NOT NULL,
+    EQUIVALENTFACTOR decimal(18,4) NULL,
+    MINIMUMUNITSONEQTRPKG decimal(18,2) NULL,
+    MINIMUMUNITSHALFPKG decimal(18,2) NULL,
+    MINIMUMUNITSTHREEQTRPKG decimal(18,2) NULL,
+    MINIMUMUNITSFULLPKG decimal(18,2) NULL,
+    PRIMARY KEY (FORMULATIONFORMAT)
+);
 -- The unduplicated counts of a federal fiscal year, one row a participant (044 CaseLoadReportBase's names): the
 -- month (CCYYMM), agency and WIC status of her enrollment, reported and redeemed participation.
 CREATE TABLE CaseloadCountUndupFederal (

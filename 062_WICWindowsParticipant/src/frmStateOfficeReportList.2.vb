@@ -457,6 +457,11 @@ Partial Public Class frmStateOfficeReportList
             lstReportSelection.Items(lstReportSelection.Items.Count - 1).SubItems.Add(AgencyVoucherAduitSubItemText)
             lstReportSelection.Items(lstReportSelection.Items.Count - 1).SubItems.Add(AgencyVoucherAuditSubItemText1)
 
+            lstReportSelection.Items.Add(SummaryStatsSupp)
+            lstReportSelection.Items(lstReportSelection.Items.Count - 1).ImageIndex = 0
+            lstReportSelection.Items(lstReportSelection.Items.Count - 1).SubItems.Add(SummaryStatsSuppDescText)
+            lstReportSelection.Items(lstReportSelection.Items.Count - 1).SubItems.Add(SummaryStatsSuppAppText)
+
             ' EBT Reports
             If AnyEBTClinics() Then
                 ' This entry is listed only when AnyEBTClinics returns True at the moment this
