@@ -10,7 +10,8 @@
 ''' V_STAFFACTIVITY and V_STAFFACTIVITY_STATEWIDE) and Breastfeeding Summary (GetBFSummary); the state office's reports over
 ''' benefit sets, instruments and certifications of a month (FI Redemption, Comparison of Prenatal and Postpartum
 ''' Certifications, Initial and Closeout Participation, Overpriced Checks, Bank Reconciliation Control, Checks with No Issuance
-''' Information, Reported Participation versus and Caseload Assigned Comparison).
+''' Information, Reported Participation versus and Caseload Assigned Comparison); the Summary Statistics Report - Supplemental's
+''' adjunctive, infant and child and women risk factor sections (uspSummaryStatistics_DPE, _ICRF, _WomenRF).
 ''' </summary>
 Public Class ParticipantReportJobTests
     Inherits ClinicJobTestBase
@@ -213,6 +214,32 @@ Public Class ParticipantReportJobTests
             Dim caseload = New WIC.CaseloadMgmt.CaseloadAssignedCompEnroll(New WIC.CaseloadMgmt.dsCaseloadAssignedComparisonEnroll).LoadCaseloadAssignedComparisonEnroll(10, 2025, "", enrollment)
             Assert.Equal({"2:B:1:0"}, caseload.CaseloadAssignedCompEnroll.Where(Function(r) r.PRIORITY = "2").Select(Function(r) r.PRIORITY & ":" & r.WICSTATUS & ":" & r.OCT & ":" & r.NOV))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub SummaryStatisticsSupplementalCountsTheMonthsParticipantsByAdjunctiveItemAndRiskFactor()
+        AddHousehold("10000111")
+        AddMember("20000111", "10000111", "Cal", New Date(2023, 8, 1), "C")
+        AddMember("20000112", "10000111", "Pia", New Date(1990, 5, 1), "P")
+        For Each m In {("20000111", 111, "C", "201"), ("20000112", 112, "P", "331")}
+            Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTEFFECTIVEDATE, CERTENDDATE, AGENCYID, SERVICESITEID, CERTWICSTATUS) VALUES ({1}, '{0}', '2025-09-01', '2026-02-28', '010', '011', '{2}')", m.Item1, m.Item2, m.Item3)
+            Exec("INSERT INTO RISKFACTOR (CERTIFICATIONID, RISKFACTORID, WICSTATUS, AGECATEGORYID) VALUES ({0}, '{1}', '{2}', '1')", m.Item2, m.Item4, m.Item3)
+            Exec("INSERT INTO CASELOADCOUNTENROLLMENT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, AGENCYID, SERVICESITEID, WICSTATUS) VALUES (202511, '{0}', '0', '010', '011', '{1}')", m.Item1, m.Item3)
+            Exec("INSERT INTO CASELOADCOUNT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, AGENCYID, SERVICESITEID) VALUES (202511, '{0}', '0', '010', '011')", m.Item1)
+        Next
+        Exec("INSERT INTO IncomeContactAdjunctiveItem (STATEWICID, SCREENDATE, ADJUNCTIVEID) VALUES ('20000112', '2025-01-02', 2), ('20000112', '2025-09-01', 3)")
+        Dim report As New WIC.CaseloadMgmt.SupplementalStatisticsSummary With {.SelectedYearMonth = "202511", .InvokedFrom = InvokedFromTypeEnum.FromMenu, .ReportBy = StateOfficeReportEnum.ByAgency}
+        Dim section = Function(s As WIC.CaseloadMgmt.SupplementalStatisticsSummary.SumStatSecNameEnum)
+                          report.ReportSection = s
+                          Return report.GetReportData().GetReportData().Tables("SummaryStatisticsSupplemental").Rows.Cast(Of DataRow)()
+                      End Function
+        Assert.Equal({"ClinicTotal:011:Pregnant:Medicaid:1"}, section(WIC.CaseloadMgmt.SupplementalStatisticsSummary.SumStatSecNameEnum.DPEProfile) _
+            .Where(Function(r) r("RecordID") = "ClinicTotal").Select(Function(r) r("RecordID") & ":" & r("LocalClinicID") & ":" & r("WICStatusDesc") & ":" & r("DPENAME") & ":" & r("DPECount")))
+        Assert.Equal({"201:1:1"}, section(WIC.CaseloadMgmt.SupplementalStatisticsSummary.SumStatSecNameEnum.ICRisk) _
+            .Where(Function(r) r("LocalClinicID") = "011" AndAlso r("RiskFactor") <> "0").Select(Function(r) r("RiskFactor") & ":" & r("Age24To30Months") & ":" & r("Child25Count")))
+        Assert.Equal({"331:1:0", "0:0:1"}, section(WIC.CaseloadMgmt.SupplementalStatisticsSummary.SumStatSecNameEnum.WomenRisk) _
+            .Where(Function(r) r("LocalClinicID") = "011" OrElse r("RiskFactorDesc") = "STATE DISTINCT TOTALS") _
+            .Where(Function(r) r("RiskFactor") <> "0" OrElse r("LocalClinicID") = "ZZ").Select(Function(r) r("RiskFactor") & ":" & r("PregCount") & ":" & r("ReportTotal")))
     End Sub
 
 End Class
