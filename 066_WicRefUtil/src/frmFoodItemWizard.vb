@@ -166,8 +166,11 @@ Partial Public Class frmFoodItemWizard
         f.FormBorderStyle = FormBorderStyle.None
         ' A form must stop being top-level before it can be added to the panel's Controls.
         f.TopLevel = False
-        ' Clear only detaches the previous step. Step forms stay in their fields and are reused.
-        pnlMain.Controls.Clear()
+        ' The previous step is only hidden: step forms stay in the panel and in their fields and are reused (Mono makes a
+        ' form taken out of the panel anew when it is added again, and runs its Load again).
+        For Each shownStep As Control In pnlMain.Controls
+            shownStep.Hide()
+        Next
         pnlMain.Controls.Add(f)
         f.Show()
         ' Docked once shown: Mono scales step 1 by its font as it loads (Windows, at its designed font, does not); docked

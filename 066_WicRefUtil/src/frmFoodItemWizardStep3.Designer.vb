@@ -36,7 +36,7 @@ Partial Class frmFoodItemWizardStep3
         Me.lblSourceCode = New System.Windows.Forms.Label
         Me.cboSourceCode = New System.Windows.Forms.ComboBox
         Me.grpPurchaseSizes = New System.Windows.Forms.GroupBox
-        Me.dgvPurchaseSizes = New System.Windows.Forms.DataGridView
+        Me.dgvPurchaseSizes = New WIC.Windows.Common.EditableDataGridView
         Me.btnBack = New System.Windows.Forms.Button
         Me.btnFinish = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
@@ -249,7 +249,7 @@ Partial Class frmFoodItemWizardStep3
     Friend WithEvents lblSourceCode As System.Windows.Forms.Label
     Friend WithEvents cboSourceCode As System.Windows.Forms.ComboBox
     Friend WithEvents grpPurchaseSizes As System.Windows.Forms.GroupBox
-    Friend WithEvents dgvPurchaseSizes As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvPurchaseSizes As WIC.Windows.Common.EditableDataGridView
     Friend WithEvents btnBack As System.Windows.Forms.Button
     Friend WithEvents btnFinish As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
