@@ -213,4 +213,63 @@ Public Class ManagementConsoleJobTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TheFoodItemWizardGoesBackToStep1AndOnToStep2Again()
+        ' U1: Back on step 2, then Next. Under Mono a step taken out of the wizard's panel was made anew when added again and
+        ' ran its Load again (step 2 added its limits to its lookup twice: 'An item with the same key has already been added').
+        Using wizard As New WicRefUtil.frmFoodItemWizard(WIC.Windows.Common.FormModeTypeEnum.Add)
+            wizard.Show()
+            Dim step1 As WicRefUtil.frmFoodItemWizardStep1 = CType(WizardStep(wizard, "frm1"), WicRefUtil.frmFoodItemWizardStep1)
+            step1.FoodItemInfo = NewCerealItem("Cereal, back and next")
+            wizard.Page = 2
+            Dim loads As Integer = 0
+            AddHandler step1.Load, Sub() loads += 1
+            wizard.Page = 1
+            Assert.Equal(0, loads)
+            wizard.Page = 2
+            Assert.True(WizardStep(wizard, "frm2").Visible)
+            Assert.False(step1.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AFoodItemIsMadeWithThePurchaseSizeAddedInStep3sNewRow()
+        ' U1: on step 3 a food distribution item chosen in the purchase sizes' new row, a quantity typed, Finish. Under Mono
+        ' the plain grid added two blank rows for the one (Finish: 'A food distribution item is required for each purchase size.').
+        Using wizard As New WicRefUtil.frmFoodItemWizard(WIC.Windows.Common.FormModeTypeEnum.Add)
+            wizard.Show()
+            CType(WizardStep(wizard, "frm1"), WicRefUtil.frmFoodItemWizardStep1).FoodItemInfo = NewCerealItem("Cereal, family box")
+            wizard.Page = 2
+            wizard.Page = 3
+            Dim step3 As Form = WizardStep(wizard, "frm3")
+            Dim grid As DataGridView = CType(step3.Controls.Find("dgvPurchaseSizes", True).Single(), DataGridView)
+            grid.CurrentCell = grid("Distribution", grid.NewRowIndex)
+            grid.CurrentCell.Value = 202
+            grid.CurrentCell = grid("Quantity", 0)
+            grid.CurrentCell.Value = 12D
+            grid.CurrentCell = grid("Distribution", 0)
+            Assert.Equal(1, CType(grid.DataSource, DataTable).Rows.Count)
+            CType(step3.Controls.Find("btnFinish", True).Single(), Button).PerformClick()
+        End Using
+        Assert.Equal("202 12", mServices.NewCentralHelper().ExecuteScalar("SELECT DISTRIBUTIONITEMID || ' ' || QUANTITY FROM ITEMPURCHASESIZE WHERE FOODITEMID = (SELECT FOODITEMID FROM FOODITEM WHERE DESCRIPTION = 'Cereal, family box')"))
+    End Sub
+
+    Private Shared Function WizardStep(wizard As WicRefUtil.frmFoodItemWizard, name As String) As Form
+        Return CType(wizard.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(wizard), Form)
+    End Function
+
+    ''' <summary>A new cereal item as step 1's Next gives it to the wizard: active, standard distribution, 16 ounces.</summary>
+    Private Shared Function NewCerealItem(description As String) As WIC.FoodInstruments.FoodItemInfo
+        Dim info As New WIC.FoodInstruments.FoodItemInfo
+        With info.FoodItem
+            .BaseFoodCategoryId = "2"
+            .Description = description
+            .IsActive = True
+            .DistributionRuleCode = "1"
+            .UnitOfMeasure = "OZ"
+            .ContainerUnitOfMeasureQuantity = 16D
+        End With
+        Return info
+    End Function
+
 End Class
