@@ -68,8 +68,9 @@ Public Class Startup
                     ' Another process with the same name counts as a duplicate when its main
                     ' window title contains the vendor id, ignoring case. This is a substring
                     ' test, so id "12" also matches a title containing "123". A process with no
-                    ' window title never matches.
-                    For Each thisProc As Process In Process.GetProcesses()
+                    ' window title never matches. Only the folder's own instances are read (under Mono a
+                    ' process of the machine that ended after the list was taken threw on its name).
+                    For Each thisProc As Process In WIC.Common.Utilities.GetProcessesByName(Process.GetCurrentProcess().ProcessName)
                         If Process.GetCurrentProcess().ProcessName = thisProc.ProcessName And Not Process.GetCurrentProcess().Id = thisProc.Id Then
                             If InStr(thisProc.MainWindowTitle, _frmVendorFolder.VendorInfo.Vendor.VendorId, CompareMethod.Text) > 0 Then
                                 _isVendorAlreadypened = True
