@@ -176,6 +176,25 @@ Public Class CertifyJobTests
         Assert.Equal("201", summary.PrtRiskFactorListItems.Cast(Of PrtRiskFactorListItem)().Single().RiskFactorId)
     End Sub
 
+    ''' <summary>
+    ''' F2 for an infant: Food Prescription > Use Default (009 DefaultPrescripton.PromptForFormulaRxItem) takes the infant's
+    ''' formula from the formula picker (frmFoodPrescriptionSelectFormula), which offers the shipped contract formula at the
+    ''' infant's limit of 9 cans.
+    ''' </summary>
+    <Fact>
+    Public Sub AnInfantsDefaultFormulaIsOfferedTheShippedContractFormula()
+        AddHousehold("10000043")
+        AddMember("20000043", "10000043", "Leo", Today.AddDays(-14), "I")
+        Exec("INSERT INTO CHILD (STATEWICID, EVERBREASTFED, CURRENTLYBREASTFED, AMOUNTBREASTFEEDING, SUPPFEEDBEGANDATE, CREATEUSERID, CREATEDTTM) VALUES ('20000043', 'N', 'N', '4', '{0:yyyy-MM-dd}', 'setup', '2026-01-05')", Today.AddDays(-14))
+        Dim infant = Instance.ParticipantServicesAgent().GetParticipant("20000043")
+
+        Using picker As New WIC.Windows.FoodInstruments.frmFoodPrescriptionSelectFormula(Nothing, infant, Today, Nothing, 0, False)
+            GetType(WIC.Windows.FoodInstruments.frmFoodPrescriptionSelectFormula).GetMethod("GetFormulaItemsByType", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(picker, Nothing)
+            Dim contract = CType(GetType(WIC.Windows.FoodInstruments.frmFoodPrescriptionSelectFormula).GetField("mContactSelectFormulas", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(picker), IList)
+            Assert.Equal("9 - Infant formula, powder", Assert.Single(contract.Cast(Of Object)()).ToString())
+        End Using
+    End Sub
+
 End Class
 
 ''' <summary>
