@@ -892,6 +892,8 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 -- The processor's transactions that its benefit history lists (052 QUALATIATransactionType, 062 frmEBTTransactionHistory).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('JPMTRANSACTIONTYPE', '1000', 'Account Setup', 1, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('JPMTRANSACTIONTYPE', '3500', 'Reset Bad PIN Count', 2, 'Y', 'Y', 'N');
+-- The benefit issuance (2000) the processor takes and lists in its benefit history too.
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('JPMTRANSACTIONTYPE', '2000', 'Benefit Issuance', 3, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('GENDER', 'M', 'Male', 2, 'Y', 'Y', 'N');
 -- The health information of a certification (F2: 062 ctlHealthInformation): the amount of breastfeeding ('4' none, as
 -- the risk factors read it), why breastfeeding stopped, smoking in the home and daily TV/video viewing.

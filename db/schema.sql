@@ -11175,6 +11175,21 @@ CREATE TABLE EBTTRANSACTIONLOG (
     PRIMARY KEY (UNIQUEMESSAGEID)
 );
 
+-- EBTCOMMUNICATION: a benefit message being sent to the EBT processor, one row a message, from before it is sent until
+-- the processor answers (052 QUALATIATransaction.SendOnlineBenefitTransaction; its benefit items upper-cased, tags
+-- stripped, the first 299 characters).
+CREATE TABLE EBTCOMMUNICATION (
+    UNIQUEMESSAGEID varchar(20) NOT NULL,
+    UNIQUEBENEFITISSUANCEID varchar(20) NULL,
+    COMMUNICATIONDATE datetime NULL,
+    HOUSEHOLDID varchar(15) NULL,
+    STARTINGDATE datetime NULL,
+    EXPIRATIONDATE datetime NULL,
+    BENEFITITEMS varchar(300) NULL,
+    WICCLINICID varchar(10) NULL,
+    PRIMARY KEY (UNIQUEMESSAGEID)
+);
+
 -- EBTBATCHTRANSACTIONLOG: the log of the EBT batch files sent to the processor, one row per file (052
 -- QUALATIABatchFileSequenceNumber: a batch file type's next sequence number is its highest UNIQUEMESSAGEID plus 1;
 -- 052 QUALATIATransaction.SendBatchFile logs each file sent, with the household it names, none for a batch file).

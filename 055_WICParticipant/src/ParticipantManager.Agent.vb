@@ -469,13 +469,14 @@ Partial Public Class ParticipantManager
     ''' accepts (return code 0000) is written from the pending tables into the food instrument tables and leaves
     ''' the pending tables. Stops at the first one not accepted: no reply or a connection failure (DT04, DT99) is a
     ''' communication error, another DT code a DT error, anything else an unknown error. A household without an EBT
-    ''' account (EBACCOUNT) has nothing to resolve.
+    ''' account (the primary cardholder that EBT Household Demographics keeps in HOUSEHOLD once the processor holds its
+    ''' account) has nothing to resolve.
     ''' </summary>
     Public Function ResolveEBTPending(ByVal householdID As String, ByVal clinicId As String, ByVal agencyId As String) As WIC.Common.Utilities.EBTIssuanceReturnCode
         Dim pending As New DataTable
         Dim sqlCommand As SqlCommand = Nothing
         Try
-            sqlCommand = CreateEbtPendingCommand("SELECT COUNT(*) FROM EBACCOUNT WHERE HOUSEHOLDID = @householdId")
+            sqlCommand = CreateEbtPendingCommand("SELECT COUNT(*) FROM HOUSEHOLD WHERE HOUSEHOLDID = @householdId AND COALESCE(EBTPRIMARYCARDHOLDERID, '') <> ''")
             sqlCommand.Parameters.AddWithValue("@householdId", If(householdID, String.Empty))
             If CInt(sqlCommand.ExecuteScalar()) = 0 Then Return CType(EbtNoAccount, WIC.Common.Utilities.EBTIssuanceReturnCode)
             sqlCommand.Dispose()
@@ -516,14 +517,18 @@ Partial Public Class ParticipantManager
         Return CType(EbtResolved, WIC.Common.Utilities.EBTIssuanceReturnCode)
     End Function
 
-    ''' <summary>The benefit items of a pending set: its instruments' pending item details per food category.</summary>
+    ''' <summary>
+    ''' The benefit items of a pending set: its instruments' pending items per food category and subcategory of their
+    ''' distribution item, each quantity packed as the issuance sends it (999v99, category 19 in hundredths).
+    ''' </summary>
     Private Function GetPendingScriptItems(ByVal setId As Integer) As dsQUALATIAScriptItem
         Dim items As New DataTable
         Dim sqlCommand As SqlCommand = Nothing
         Try
             sqlCommand = CreateEbtPendingCommand(
-                "SELECT d.FOODCATEGORYCD, d.FOODSUBCATEGORYCD, SUM(d.ITEMQUANTITY) AS QUANTITY " &
-                "FROM EBTPENDING_FOODINSTRUMENTITEMDETAIL d JOIN EBTPENDING_FOODINSTRUMENT f ON f.FOODINSTRUMENTID = d.FOODINSTRUMENTID " &
+                "SELECT d.FOODCATEGORYCD, d.FOODSUBCATEGORYCD, SUM(i.ITEMQUANTITY) AS QUANTITY " &
+                "FROM EBTPENDING_FOODINSTRUMENTITEM i JOIN EBTPENDING_FOODINSTRUMENT f ON f.FOODINSTRUMENTID = i.FOODINSTRUMENTID " &
+                "JOIN FOODDISTRIBUTIONITEM d ON d.DISTRIBUTIONITEMID = i.DISTRIBUTIONITEMID " &
                 "WHERE f.FOODINSTRUMENTSETID = @setId GROUP BY d.FOODCATEGORYCD, d.FOODSUBCATEGORYCD")
             sqlCommand.Parameters.Add("@setId", SqlDbType.Int).Value = setId
             Using adapter As New SqlDataAdapter(sqlCommand)
@@ -536,7 +541,8 @@ Partial Public Class ParticipantManager
         Dim scriptItems As New dsQUALATIAScriptItem
         For Each item As DataRow In items.Rows
             scriptItems.ScriptItems.AddScriptItemsRow(String.Empty & item("FOODCATEGORYCD"), String.Empty & item("FOODSUBCATEGORYCD"),
-                String.Empty & item("QUANTITY"), Nothing, Nothing, Nothing, CStr(setId))
+                WIC.Common.Utilities.ConvertDoubleToPackedDecimal(CDbl(item("QUANTITY")) / If(String.Empty & item("FOODCATEGORYCD") = "19", 100, 1), "999v99"),
+                Nothing, Nothing, Nothing, CStr(setId))
         Next
         Return scriptItems
     End Function

@@ -6,11 +6,14 @@
 ' with return code DT75 (no account, as EBTHouseholdAccount.HasQUALATIAAccount reads it) for a household it does not
 ' hold; a set-up with the account as kept; a PIN reset or a bad PIN count reset of a card it does not hold with DT74;
 ' a card history (3100) with the cards given (created 0003, replacing an earlier 0503; the latest active, status 01,
-' the earlier 02). It logs each account set-up and bad PIN count reset of a household (its transaction code, date, time
-' and return code) and answers a benefit history (3300) with the household's logged transactions between the dates
-' asked for, a redemption history (3400) with the redemptions it has seen and an account balance (3200) with the
-' benefits it holds (none: it takes no benefits and no store redeems through it). For any other message (benefits) it
-' is not available: HTTP 503 without an answer, which 052 QUALATIATransaction takes as no answer from the processor.
+' the earlier 02). It takes a benefit issuance (2000) for a household whose account it holds, answering it as the
+' gateway accepts one (the request's fields, its clinic as CLINIC_ID, return code 0000). It logs each account set-up,
+' bad PIN count reset and benefit issuance of a household (its transaction code, date, time, return code and, for a
+' benefit, the issuance number and each item's category, subcategory and quantity) and answers a benefit history (3300)
+' with the household's logged transactions between the dates asked for, a redemption history (3400) with the
+' redemptions it has seen and an account balance (3200) with the balances it holds (none: it keeps no balances and no
+' store redeems through it). For a benefit of a household it does not hold, and any other message, it is not
+' available: HTTP 503 without an answer, which 052 QUALATIATransaction takes as no answer from the processor.
 
 
 Namespace Global.WicServicesStandIn
@@ -43,6 +46,15 @@ Namespace Global.WicServicesStandIn
                         Field(request, "RETURN_CODE").InnerText = If(household Is Nothing, "DT74", "0000")
                         If household IsNot Nothing Then Log(household, request)
                     Case "WIC_BEN_HIST_REQUEST", "REDEMPTION_HISTORY_REQUEST", "WIC_ACCT_BAL_REQUEST" : request = History(request)
+                    Case "WIC_BENEFIT_REQUEST"
+                        Dim household As String = Field(request, "RECIPIENT_NUMBER").InnerText.Trim()
+                        If household = "" OrElse IO.Directory.GetFiles(Folder, household & "_*.xml").Length = 0 Then Throw New NotSupportedException("The EBT processor stand-in holds no account of household " & household & ".")
+                        request = ReplyOf(request, "WIC_BENEFIT_REPLY")
+                        Field(request, "CLINIC_ID").InnerText = Field(request, "RECIPIENT_CLINIC_ID").InnerText
+                        Field(request, "RETURN_CODE").InnerText = "0000"
+                        For Each item As XmlElement In request.GetElementsByTagName("SCRIPT_ITEM", Schema)
+                            Log(household, request, item)
+                        Next
                     Case Else : Throw New NotSupportedException("The EBT processor stand-in does not answer " & request.LocalName & ".")
                 End Select
             End SyncLock
@@ -126,9 +138,10 @@ Namespace Global.WicServicesStandIn
 
         Private Shared ReadOnly LogFields() As String = {"LOG_TRAN_CODE", "LOG_DATE", "LOG_TIME", "RESPONSE_CODE", "ISSUANCE_NUMBER", "APPLIED_CAT", "APPLIED_SUBCAT", "APPLIED_QUANTITY"}
 
-        ''' <summary>Logs a message served for a household: its code, date, time (HHmmssff) and return code, no benefit.</summary>
-        Private Shared Sub Log(ByVal household As String, ByVal message As XmlElement)
-            IO.File.AppendAllText(IO.Path.Combine(Folder, household & "_log.txt"), String.Join("|", Field(message, "TRANCODE").InnerText, Date.Now.ToString("yyyyMMdd|HHmmssff"), Field(message, "RETURN_CODE").InnerText, "", "", "", "00000") & vbLf)
+        ''' <summary>Logs a message served for a household: its code, date, time (HHmmssff) and return code, and a benefit's issuance number and item.</summary>
+        Private Shared Sub Log(ByVal household As String, ByVal message As XmlElement, Optional ByVal item As XmlElement = Nothing)
+            Dim benefit() As String = If(item Is Nothing, {"", "", "", "00000"}, {Field(message, "ISSUANCE_NUMBER").InnerText, Field(item, "CATEGORY").InnerText, Field(item, "SUB_CAT").InnerText, Field(item, "QUANTITY").InnerText})
+            IO.File.AppendAllText(IO.Path.Combine(Folder, household & "_log.txt"), String.Join("|", Field(message, "TRANCODE").InnerText, Date.Now.ToString("yyyyMMdd|HHmmssff"), Field(message, "RETURN_CODE").InnerText, String.Join("|", benefit)) & vbLf)
         End Sub
 
         ''' <summary>The household the processor gave a card to, or Nothing.</summary>
