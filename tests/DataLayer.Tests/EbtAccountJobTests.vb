@@ -113,4 +113,29 @@ Public Class EbtAccountJobTests
         Assert.Equal(WIC.Common.Utilities.EBTIssuanceReturnCode.ProcedureError, WIC.ServiceAgents.Instance.ParticipantServicesAgent().ResolveEBTPendting("30000009", "012", "010"))
     End Sub
 
+    ''' <summary>
+    ''' F5 Resolve EBT Issuances... once the household's account is set up (F7 Send EBT Data): its issuance left pending
+    ''' by a failed send is taken by the processor and moved from the pending tables into the food instrument tables.
+    ''' </summary>
+    <Fact>
+    Public Sub APendingIssuanceOfAHouseholdWithAnAccountIsResolvedAndMoved()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("UPDATE EBTCONNECTIONINFO SET VALUE = '" & mServices.Url & "EBTProcessor' WHERE NAME = 'SOAPURI'")
+        central.ExecuteNonQuery("INSERT INTO HOUSEHOLD (HOUSEHOLDID, MAILADDRESS, MAILCITY, MAILSTATE, MAILZIP, TELEPHONE1, HOUSEHOLDSIZE, CREATEUSERID, CREATEDTTM) VALUES ('30000004', '3 Elm Street', 'Capital City', 'ZZ', '99002', '5555550179', 1, 'setup', '2026-01-05')")
+        central.ExecuteNonQuery("INSERT INTO EBTPENDING_HOUSEHOLDS (HOUSEHOLDID, STATEWICID, FOODINSTRUMENTSETID, EBTISSUANCENBR, ERRORCODE, CREATEUSERID, CREATEDTTM) VALUES ('30000004', '30000041', 3004, 34, '2', 'setup', '2026-12-01')")
+        central.ExecuteNonQuery("INSERT INTO EBTPENDING_FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE, FIRSTUSEDATE, LASTUSEDATE, CREATEUSERID, CREATEDTTM) VALUES (3004, '30000041', '010', '012', '2026-12-01', '2026-12-01', '2026-12-31', 'setup', '2026-12-01')")
+        central.ExecuteNonQuery("INSERT INTO EBTPENDING_FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, DELIVERYSYSTEMTYPE, SERIALNO, CREATEUSERID, CREATEDTTM) VALUES (3004, 3004, '0', 'E', '10003004', 'setup', '2026-12-01')")
+        central.ExecuteNonQuery("INSERT INTO EBTPENDING_FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY, FOODITEMID, CREATEUSERID, CREATEDTTM) VALUES (3004, 201, 4, 101, 'setup', '2026-12-01')")
+        Dim account As New WIC.Participant.EBTHouseholdAccount(New WIC.Participant.dsEBTHouseholdAccount(), "vm")
+        account.AddDemographicInfo("30000004", WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, "5555550179", "Ines", "", "Vega", "3 Elm Street", "", "Capital City", "ZZ", "99002", Today.AddYears(-25), "012", "3"c)
+        account.SetSPIRITCardholderID(WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, "30000041")
+        Dim xml As String = Nothing
+        Call New WIC.Common.DataSetTranslator().WriteXMLResponse(account.DataSet, xml, "", "")
+        Call New WIC.Common.DataSetTranslator().CheckForException(WIC.ServiceAgents.ServiceInstance.ParticipantServices().SaveEBTHouseholdAccount(xml, "012", "010", False))
+
+        Assert.Equal(WIC.Common.Utilities.EBTIssuanceReturnCode.Success, WIC.ServiceAgents.Instance.ParticipantServicesAgent().ResolveEBTPendting("30000004", "012", "010"))
+        Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EBTPENDING_HOUSEHOLDS WHERE HOUSEHOLDID = '30000004'")))
+        Assert.Equal(4L, CLng(central.ExecuteScalar("SELECT i.ITEMQUANTITY FROM FOODINSTRUMENTITEM i JOIN FOODINSTRUMENT f ON f.FOODINSTRUMENTID = i.FOODINSTRUMENTID JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID WHERE s.STATEWICID = '30000041'")))
+    End Sub
+
 End Class
