@@ -2370,5 +2370,13 @@ INSERT INTO STATUSASSIGNEDCASELOADSS (AGENCYID, SERVICESITEID, WICSTATUS, ASSIGN
 INSERT INTO STATUSASSIGNEDCASELOADSS (AGENCYID, SERVICESITEID, WICSTATUS, ASSIGNEDCASELOAD) VALUES ('010', '012', 'I', 0);
 INSERT INTO STATUSASSIGNEDCASELOADSS (AGENCYID, SERVICESITEID, WICSTATUS, ASSIGNEDCASELOAD) VALUES ('010', '012', 'C', 0);
 
+-- Communication templates of the vendor system and their sender (040 frmSelectCommunicationTemplate "Vendor",
+-- 061 frmEditCommunicationTemplate; uspGetCurrentCommunicationTemplates, uspSaveCommunicationData).
+INSERT INTO CommunicationSender (CommunicationSenderID, SenderName, SenderAddress, SenderDescription, ActiveFrom, ActiveTo) VALUES (1, 'WIC Vendor Management', 'vendors@wic.example.org', 'State WIC vendor unit', '2024-01-01', NULL);
+INSERT INTO CommunicationTemplate (CommunicationTemplateID, CommunicationSenderID, SystemName, ProcessName, FunctionName, Subject, Body, ActiveFrom, ActiveTo) VALUES (1, 1, 'Vendor', 'Training', 'TrainingInvitation', 'WIC vendor training invitation', 'Your store is invited to the WIC vendor training. Please see the enclosed date, time and place.', '2024-01-01', NULL);
+INSERT INTO CommunicationTemplate (CommunicationTemplateID, CommunicationSenderID, SystemName, ProcessName, FunctionName, Subject, Body, ActiveFrom, ActiveTo) VALUES (2, 1, 'Vendor', 'Monitoring', 'ViolationNotice', 'WIC vendor violation notice', 'A WIC violation was found at your store. Please see the enclosed notice.', '2024-01-01', NULL);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('CommunicationSender', 1);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('CommunicationTemplate', 2);
+
 -- REFERENCETABLECATALOG: the catalogued tables stand as shipped; loading their rows above marked them changed (schema.sql).
 UPDATE REFERENCETABLECATALOG SET MODIFYDTTM = '2024-01-01';

@@ -2559,6 +2559,32 @@ CREATE TABLE CLASSTYPE (
     PRIMARY KEY (CLASSTYPEID)
 );
 
+-- CommunicationSender: who a communication is sent as (022 SystemManager.SaveCommunicationData, CommunicationData)
+CREATE TABLE CommunicationSender (
+    CommunicationSenderID int NOT NULL,
+    SenderName varchar(100) NULL,
+    SenderAddress varchar(100) NULL,
+    SenderDescription varchar(100) NULL,
+    ActiveFrom datetime NULL,
+    ActiveTo datetime NULL,
+    PRIMARY KEY (CommunicationSenderID)
+);
+
+-- CommunicationTemplate: the subject and body of a system's communication (040 frmSelectCommunicationTemplate,
+-- 061 frmEditCommunicationTemplate; 022 SystemManager)
+CREATE TABLE CommunicationTemplate (
+    CommunicationTemplateID int NOT NULL,
+    CommunicationSenderID int NULL,
+    SystemName varchar(50) NULL,
+    ProcessName varchar(50) NULL,
+    FunctionName varchar(50) NULL,
+    Subject varchar(250) NULL,
+    Body text NULL,
+    ActiveFrom datetime NULL,
+    ActiveTo datetime NULL,
+    PRIMARY KEY (CommunicationTemplateID)
+);
+
 -- Contact: WIC/Common/Mapping/ContactMapping.vb
 CREATE TABLE Contact (
     ContactID int NOT NULL,
