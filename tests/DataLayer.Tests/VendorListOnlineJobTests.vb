@@ -533,4 +533,17 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(New Byte() {255, 216, 255, 224, 1, 2}, agent.GetVendorImage("461", listed.AddedDate).Contents)
     End Sub
 
+    ''' <summary>V5: Manage Communication Templates (frmEditCommunicationTemplate) saves a template's changed subject; the
+    ''' template is read back with it.</summary>
+    <Fact>
+    Public Sub ACommunicationTemplatesChangedSubjectIsReadBack()
+        Dim agent = Instance.SystemServicesAgent
+        Dim template = agent.GetCommunicationData(CInt(agent.GetCurrentCommunicationTemplates("Vendor").Tables(0).Rows(0)("CommunicationTemplateID")))
+        template.Subject = "Renewal reminder"
+
+        ServiceInstance.SystemServices.SaveCommunicationData(WIC.Common.Utilities.FromObjectToXML(template))
+
+        Assert.Equal("Renewal reminder", agent.GetCommunicationData(template.CommunicationTemplateID).Subject)
+    End Sub
+
 End Class
