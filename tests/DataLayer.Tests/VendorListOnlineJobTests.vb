@@ -541,8 +541,9 @@ Public Class VendorListOnlineJobTests
         Dim template = agent.GetCommunicationData(CInt(agent.GetCurrentCommunicationTemplates("Vendor").Tables(0).Rows(0)("CommunicationTemplateID")))
         template.Subject = "Renewal reminder"
 
-        ServiceInstance.SystemServices.SaveCommunicationData(WIC.Common.Utilities.FromObjectToXML(template))
+        Dim saved As String = ServiceInstance.SystemServices.SaveCommunicationData(WIC.Common.Utilities.FromObjectToXML(template))
 
+        Assert.Equal(template.CommunicationTemplateID & "-" & template.CommunicationSenderID, WIC.Common.Utilities.FromXMLToObject(saved, GetType(String)))
         Assert.Equal("Renewal reminder", agent.GetCommunicationData(template.CommunicationTemplateID).Subject)
     End Sub
 

@@ -8,6 +8,9 @@
 ' lists the programs deployed with the server (the program folder it was started from) and their assembly versions; the
 ' largest request it takes (GetMaxRequestLength, which 064's image and document windows size their files by) is the
 ' ASP.NET default the agent's offline branch reads too, in bytes, as plain text (this server sets no limit of its own).
+' A communication template saved (SaveCommunicationData, from 061 frmEditCommunicationTemplate) comes as the XML of a
+' CommunicationData and is saved by SystemManager.SaveCommunicationData; its answer, the template's and the sender's ids,
+' goes back as the XML of a string, which the window reads with FromXMLToObject.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -23,6 +26,11 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function GetGrantee() As String
             Return New WIC.Utilities.SystemManager().GetGrantee(New WIC.Utilities.dsGrantee()).GetXml()
+        End Function
+
+        Public Function SaveCommunicationData(ByVal CommDataXML As String) As String
+            Dim data = CType(WIC.Common.Utilities.FromXMLToObject(CommDataXML, GetType(WIC.Utilities.CommunicationData)), WIC.Utilities.CommunicationData)
+            Return WIC.Common.Utilities.FromObjectToXML(New WIC.Utilities.SystemManager().SaveCommunicationData(data))
         End Function
 
         Public Function GetMaxRequestLength() As String
