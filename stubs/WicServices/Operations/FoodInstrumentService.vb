@@ -12,7 +12,8 @@
 ' empty detail; an EBT issuance's number, its pending log and its cross-reference update (009 EBTIssuanceSender), by 050 EBTIssuance
 ' as the agent's offline branch calls it, the lists and data set read from the XML the agent sends; the state office's
 ' Overpriced Checks, Bank Reconciliation Control and Initial and Closeout Participation reports (062 frmStateOfficeReportList)
-' over 050's report classes (OverpricedChecks, BankReconciliation, InitAndClosoutParticipation).
+' over 050's report classes (OverpricedChecks, BankReconciliation, InitAndClosoutParticipation); its EBT Issuance
+' Reconciliation (050 EBTReconciliation's data set of the period, which the window reads with ReadXml).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -100,6 +101,10 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function GetInitAndCloseoutParticipation(ByVal ParticipationCYM As String) As WIC.FoodInstruments.dsInitAndCloseoutParticipation
             Return New WIC.FoodInstruments.InitAndClosoutParticipation(ParticipationCYM).LoadData()
+        End Function
+
+        Public Function GetEBTReconciliationData(ByVal StartDate As Date, ByVal EndDate As Date) As DataSet
+            Return New WIC.FoodInstruments.EBTReconciliation(StartDate, EndDate, True).ReconciliationDataset
         End Function
 
     End Class
