@@ -3571,6 +3571,101 @@ CREATE TABLE FORMULAPACKAGE (
     MINIMUMUNITSFULLPKG decimal(18,2) NULL,
     PRIMARY KEY (FORMULATIONFORMAT)
 );
+-- The unduplicated counts of a state fiscal year and of a calendar year, one row a participant, as 041
+-- CaseloadUnduplicated writes them: the month (CCYYMM), agency, clinic, WIC status and priority of her enrollment,
+-- reported and redeemed participation (044 UnduplicatedEnrollmentYearlyState / UnduplicatedEnrollmentCalendar read them).
+CREATE TABLE CaseloadCountUndupState (
+    FiscalYear int NOT NULL,
+    StateWICID varchar(8) NOT NULL,
+    EnrollPartCYM int NULL,
+    EnrollPartAgencyID varchar(3) NULL,
+    EnrollPartServiceSiteID varchar(3) NULL,
+    EnrollPartWICStatus varchar(1) NULL,
+    EnrollPartPriority varchar(2) NULL,
+    EnrollPartSubPriority varchar(2) NULL,
+    ReportedPartCYM int NULL,
+    ReportedPartAgencyID varchar(3) NULL,
+    ReportedPartServiceSiteID varchar(3) NULL,
+    ReportedPartWICStatus varchar(1) NULL,
+    ReportedPartPriority varchar(2) NULL,
+    ReportedPartSubPriority varchar(2) NULL,
+    RedeemedPartCYM int NULL,
+    RedeemedPartAgencyID varchar(3) NULL,
+    RedeemedPartServiceSiteID varchar(3) NULL,
+    RedeemedPartWICStatus varchar(1) NULL,
+    RedeemedPartPriority varchar(2) NULL,
+    RedeemedPartSubPriority varchar(2) NULL,
+    AmountBreastfed varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDTTM datetime NULL,
+    PRIMARY KEY (FiscalYear, StateWICID)
+);
+CREATE TABLE CaseloadCountUndupCalendar (
+    FiscalYear int NOT NULL,
+    StateWICID varchar(8) NOT NULL,
+    EnrollPartCYM int NULL,
+    EnrollPartAgencyID varchar(3) NULL,
+    EnrollPartServiceSiteID varchar(3) NULL,
+    EnrollPartWICStatus varchar(1) NULL,
+    EnrollPartPriority varchar(2) NULL,
+    EnrollPartSubPriority varchar(2) NULL,
+    ReportedPartCYM int NULL,
+    ReportedPartAgencyID varchar(3) NULL,
+    ReportedPartServiceSiteID varchar(3) NULL,
+    ReportedPartWICStatus varchar(1) NULL,
+    ReportedPartPriority varchar(2) NULL,
+    ReportedPartSubPriority varchar(2) NULL,
+    RedeemedPartCYM int NULL,
+    RedeemedPartAgencyID varchar(3) NULL,
+    RedeemedPartServiceSiteID varchar(3) NULL,
+    RedeemedPartWICStatus varchar(1) NULL,
+    RedeemedPartPriority varchar(2) NULL,
+    RedeemedPartSubPriority varchar(2) NULL,
+    AmountBreastfed varchar(1) NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDTTM datetime NULL,
+    PRIMARY KEY (FiscalYear, StateWICID)
+);
+-- The month's redemptions by agency ('00' the statewide row), WIC status and program, as 041 RedemptionReconciliation
+-- writes them (044 FoodInstrumentPackageCost reads them).
+CREATE TABLE RedemptionReconciliation (
+    RedemptionCYM int NOT NULL,
+    AgencyID varchar(3) NOT NULL,
+    WICStatus varchar(1) NOT NULL,
+    ProgramCode varchar(1) NOT NULL,
+    SumFIRedeemed decimal(18,2) NULL,
+    CountFIRedeemed int NULL,
+    CountParticipantsRedeemed int NULL,
+    CreateUserID varchar(20) NULL,
+    CreateDTTM datetime NULL,
+    PRIMARY KEY (RedemptionCYM, AgencyID, WICStatus, ProgramCode)
+);
+-- The month's caseload projection figures by agency and clinic, as 041 CaseloadProjection writes them (044
+-- CaseloadProjection reads them).
+CREATE TABLE CaseLoadProjection (
+    AgencyID varchar(3) NOT NULL,
+    ServiceSiteId varchar(3) NULL,
+    ReportYear varchar(4) NOT NULL,
+    ReportMonth varchar(2) NOT NULL,
+    EnrollmentCountISS int NULL,
+    RptdPartISS int NULL,
+    RdmdPart30D int NULL,
+    RdmdPartCO int NULL,
+    RdmdFIS30D int NULL,
+    RdmdFISCO int NULL,
+    FoodExpCO decimal(18,2) NULL,
+    AvgRdmdFICost30D decimal(18,2) NULL,
+    AvgRdmdFICostCO decimal(18,2) NULL,
+    AvgReconFICostISS decimal(18,2) NULL,
+    CreateUserid varchar(20) NULL,
+    CreateDTTM datetime NULL
+);
+-- The agencies' estimated eligibles of a fiscal year that 044's reports read (EstimatedEligCompRptdPart,
+-- RdmdParticipationHiRiskPriorityGoal) under the name CaseLoadReportBase gives them: those the Estimated Eligible
+-- Caseload window saves (AGENCYELIGIBLES).
+CREATE VIEW LocalAgencyEligibles AS SELECT FISCALYEARID AS FiscalYearID, AGENCYID AS AgencyID, PREGNANTWOMEN AS PregnantWomen,
+    POSTPARTUMWOMEN AS PostpartumWomen, INFANTS AS Infants, CHILDREN AS Children, PRIORITY1 AS Priority1, PRIORITY2 AS Priority2,
+    PRIORITY3 AS Priority3 FROM AGENCYELIGIBLES;
 -- The unduplicated counts of a federal fiscal year, one row a participant (044 CaseLoadReportBase's names): the
 -- month (CCYYMM), agency and WIC status of her enrollment, reported and redeemed participation.
 CREATE TABLE CaseloadCountUndupFederal (

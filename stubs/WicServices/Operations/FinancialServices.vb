@@ -6,13 +6,16 @@
 ' the FNS-798 workbook's queries (049 FinancialManager.GetDataset) as text; the supplier rebate report (049 SupplierRebate);
 ' the fund management summary (049 FundMgmtSummary) of a federal fiscal year and natural account; the food obligations and
 ' expenditures of a month (049 FoodObligationsExpenditures); the obligation value of the fiscal year's outstanding
-' instruments (049 ObligationValueForOutstandingFIsIssued) and the close-out summary of a month (049 WICCloseoutSummary).
+' instruments (049 ObligationValueForOutstandingFIsIssued) and the close-out summary of a month (049 WICCloseoutSummary);
+' the state office's Agency Check Audit Report (062 frmAgencyDateRangeWithExcelReportDialog), which nothing in the tree
+' fills: the agency's instruments issued in a range and their participants, into 049 dsAgencyVoucherAudit.
 
 Imports WIC.FinancialManagement
 
 Namespace Global.WicServicesStandIn.Operations
 
     Public Class FinancialServices
+        Inherits WIC.Common.BusinessManagerBase
 
         ''' <summary>
         ''' The supplier's latest other invoice of the redemption month and year given (frmPrintRebateInvoice): its id,
@@ -115,6 +118,48 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function GetWICCloseoutSummaryReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal reportHeading As String) As WIC.Reporting.ReportData
             Return New WICCloseoutSummary() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .ReportHeading = reportHeading}.GetReportData()
         End Function
+
+        ''' <summary>
+        ''' The Agency Check Audit Report (062 frmAgencyDateRangeWithExcelReportDialog): each food instrument of the benefit
+        ''' sets the agency's clinics issued from StartDate to EndDate, with its participant, her household and its latest
+        ''' income screening, the issuing clinic and staff member and whether it was voided; and each participant issued in
+        ''' the range once (her latest issuance), the two tables of 049 dsAgencyVoucherAudit the window reads.
+        ''' </summary>
+        Public Function LoadAgencyVoucherAudit(ByVal Agencyid As String, ByVal StartDate As Date, ByVal EndDate As Date) As dsAgencyVoucherAudit
+            Dim data As New dsAgencyVoucherAudit()
+            Const Columns As String = "s.SERVICESITENAME AS ClinicName, m.STATEWICID AS MemberID, m.HOUSEHOLDID AS HouseholdID, " &
+                "CAST(h.HOUSEHOLDSIZE AS varchar(5)) AS HouseholdSize, h.ADDRESS AS HouseholdAddress, h.MAILCITY AS HouseholdCity, {0}, " &
+                "c.NAME AS HouseholdCounty, CAST(ic.ANNUALAMOUNT AS varchar(20)) AS {1}, strftime('%m/%d/%Y', m.DATEOFBIRTH) AS DateOfBirth, " &
+                "m.GENDER AS Gender, m.MEDICAID AS {2}, strftime('%m/%d/%Y', m.CERTSTARTDATE) AS CertStartDate, " &
+                "strftime('%m/%d/%Y', fs.ISSUEDDATE) AS IssueDate, fs.CREATEUSERID AS StaffID, " &
+                "CASE WHEN f.VOIDEDDATE IS NULL THEN 'N' ELSE 'Y' END AS VoidFlag, strftime('%m/%d/%Y', f.VOIDEDDATE) AS VoidDate "
+            Const Tables As String = "FROM FOODINSTRUMENT f JOIN FOODINSTRUMENTSET fs ON fs.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID " &
+                "JOIN MEMBER m ON m.STATEWICID = fs.STATEWICID LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID " &
+                "LEFT JOIN COUNTY c ON c.COUNTYCD = h.COUNTYCD LEFT JOIN SERVICESITE s ON s.AGENCYID = fs.AGENCYID AND s.SERVICESITEID = fs.SERVICESITEID " &
+                "LEFT JOIN INCOMECONTACT ic ON ic.STATEWICID = m.STATEWICID AND ic.SCREENDATE = (SELECT MAX(i2.SCREENDATE) FROM INCOMECONTACT i2 WHERE i2.STATEWICID = m.STATEWICID) " &
+                "WHERE fs.AGENCYID = @p0 AND date(fs.ISSUEDDATE) BETWEEN @p1 AND @p2 "
+            Fill(data.Tables("AgencyVouchersAudit"), "SELECT f.SERIALNO AS VoucherSerialNumber, " & String.Format(Columns, "h.ZIPCODE AS HouseholdZip", "IncomeAmount", "MedicalAid") &
+                 ", s.SERVICESITENAME AS IssueClinic " & Tables & "ORDER BY fs.ISSUEDDATE, f.SERIALNO", Agencyid, StartDate.ToString("yyyy-MM-dd"), EndDate.ToString("yyyy-MM-dd"))
+            Fill(data.Tables("VoucherAuditParticipants"), "SELECT " & String.Format(Columns, "h.ZIPCODE AS HouseholdZipCode", "AnnualIncome", "Medicaid") & Tables &
+                 "AND fs.ISSUEDDATE = (SELECT MAX(f2s.ISSUEDDATE) FROM FOODINSTRUMENTSET f2s WHERE f2s.STATEWICID = fs.STATEWICID AND f2s.AGENCYID = @p0 AND date(f2s.ISSUEDDATE) BETWEEN @p1 AND @p2) " &
+                 "AND f.FOODINSTRUMENTID = (SELECT MIN(f3.FOODINSTRUMENTID) FROM FOODINSTRUMENT f3 WHERE f3.FOODINSTRUMENTSETID = fs.FOODINSTRUMENTSETID) " &
+                 "ORDER BY s.SERVICESITENAME, m.STATEWICID", Agencyid, StartDate.ToString("yyyy-MM-dd"), EndDate.ToString("yyyy-MM-dd"))
+            Return data
+        End Function
+
+        ''' <summary>Fills a table of a typed DataSet from a query whose values @p0, @p1 ... are given.</summary>
+        Private Sub Fill(ByVal table As DataTable, ByVal sql As String, ParamArray ByVal values() As Object)
+            Try
+                Using command As New SqlClient.SqlCommand(sql, CType(DBHelper.DatabaseConnection, SqlClient.SqlConnection)), adapter As New SqlClient.SqlDataAdapter(command)
+                    For i As Integer = 0 To values.Length - 1
+                        command.Parameters.AddWithValue("@p" & i, values(i))
+                    Next
+                    adapter.Fill(table)
+                End Using
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+        End Sub
 
         Private Shared Function Invoice(ByVal invoiceId As Integer, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String) As RptRebateInvoice
             Return New RptRebateInvoice() With {.InvoiceID = invoiceId, .NumberBreastfed = numberOfBreastfed, .NumberNonBreastfed = numberOfNonBeastfed, .ExpressMailRef = expressMailRef, .ReportHeading = reportHeading}
