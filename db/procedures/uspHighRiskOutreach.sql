@@ -7,33 +7,34 @@
 -- agency @AgencyID alone when given), 1 the state ('ZZZ'), 3 both. Columns in the order the caller copies them.
 -- Parameters: @ReportBy int, @reptEndMonthInt int, @AgencyID char(3)
 SET NOCOUNT ON;
-WITH p AS (SELECT e, fy, (e / 100) * 12 + e % 100 - (fy * 12 + 10) + 1 AS n
+WITH fiscal AS (SELECT e, fy, (e / 100) * 12 + e % 100 - (fy * 12 + 10) + 1 AS n,
+                  (fy + 0) * 100 + 10 AS OctCYM, (fy + 0) * 100 + 11 AS NovCYM, (fy + 0) * 100 + 12 AS DecCYM, (fy + 1) * 100 + 1 AS JanCYM, (fy + 1) * 100 + 2 AS FebCYM, (fy + 1) * 100 + 3 AS MarCYM, (fy + 1) * 100 + 4 AS AprCYM, (fy + 1) * 100 + 5 AS MayCYM, (fy + 1) * 100 + 6 AS JunCYM, (fy + 1) * 100 + 7 AS JulCYM, (fy + 1) * 100 + 8 AS AugCYM, (fy + 1) * 100 + 9 AS SepCYM
            FROM (SELECT CAST(@reptEndMonthInt AS INTEGER) AS e,
                         CASE WHEN CAST(@reptEndMonthInt AS INTEGER) % 100 >= 10 THEN CAST(@reptEndMonthInt AS INTEGER) / 100 ELSE CAST(@reptEndMonthInt AS INTEGER) / 100 - 1 END AS fy)),
-     r AS (SELECT c.* FROM CASELOADCOUNT c, p
+     reported AS (SELECT c.* FROM CASELOADCOUNT c, fiscal p
            WHERE c.RPTEDTHISMONTH = 'Y' AND c.PARTICIPATIONCYM BETWEEN p.fy * 100 + 10 AND p.e
              AND c.STATEWICID NOT IN ('PAIDNISS', 'FICOMPBY', 'FICOMPLY')),
-     g AS (SELECT r.AGENCYID AS AgencyID, a.NAME AS AgencyName, r.WICSTATUS, r.PRIORITY, r.PARTICIPATIONCYM, r.STATEWICID
-           FROM r JOIN AGENCY a ON a.AGENCYID = r.AGENCYID
+     scoped AS (SELECT r.AGENCYID AS AgencyID, a.NAME AS AgencyName, r.WICSTATUS, r.PRIORITY, r.PARTICIPATIONCYM, r.STATEWICID
+           FROM reported r JOIN AGENCY a ON a.AGENCYID = r.AGENCYID
            WHERE CAST(@ReportBy AS INTEGER) IN (0, 3) AND (IFNULL(@AgencyID, '') = '' OR r.AGENCYID = @AgencyID)
            UNION ALL
            SELECT 'ZZZ', 'State', r.WICSTATUS, r.PRIORITY, r.PARTICIPATIONCYM, r.STATEWICID
-           FROM r WHERE CAST(@ReportBy AS INTEGER) IN (1, 3)),
-     t AS (SELECT r.AgencyID, r.AgencyName, r.WICSTATUS AS WicStatus, IFNULL(r.PRIORITY, '') AS Priority,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 0) * 100 + 10 AND (p.fy + 0) * 100 + 10 <= p.e THEN r.STATEWICID END) AS OctCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 0) * 100 + 11 AND (p.fy + 0) * 100 + 11 <= p.e THEN r.STATEWICID END) AS NovCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 0) * 100 + 12 AND (p.fy + 0) * 100 + 12 <= p.e THEN r.STATEWICID END) AS DecCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 1) * 100 + 1 AND (p.fy + 1) * 100 + 1 <= p.e THEN r.STATEWICID END) AS JanCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 1) * 100 + 2 AND (p.fy + 1) * 100 + 2 <= p.e THEN r.STATEWICID END) AS FebCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 1) * 100 + 3 AND (p.fy + 1) * 100 + 3 <= p.e THEN r.STATEWICID END) AS MarCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 1) * 100 + 4 AND (p.fy + 1) * 100 + 4 <= p.e THEN r.STATEWICID END) AS AprCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 1) * 100 + 5 AND (p.fy + 1) * 100 + 5 <= p.e THEN r.STATEWICID END) AS MayCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 1) * 100 + 6 AND (p.fy + 1) * 100 + 6 <= p.e THEN r.STATEWICID END) AS JunCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 1) * 100 + 7 AND (p.fy + 1) * 100 + 7 <= p.e THEN r.STATEWICID END) AS JulCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 1) * 100 + 8 AND (p.fy + 1) * 100 + 8 <= p.e THEN r.STATEWICID END) AS AugCnt,
-       COUNT(DISTINCT CASE WHEN r.PARTICIPATIONCYM = (p.fy + 1) * 100 + 9 AND (p.fy + 1) * 100 + 9 <= p.e THEN r.STATEWICID END) AS SepCnt
-           FROM g r, p
-           GROUP BY r.AgencyID, r.AgencyName, r.WICSTATUS, IFNULL(r.PRIORITY, ''))
+           FROM reported r WHERE CAST(@ReportBy AS INTEGER) IN (1, 3)),
+     counted AS (SELECT x.AgencyID, x.AgencyName, x.WICSTATUS AS WicStatus, IFNULL(x.PRIORITY, '') AS Priority,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.OctCYM AND p.OctCYM <= p.e THEN x.STATEWICID END) AS OctCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.NovCYM AND p.NovCYM <= p.e THEN x.STATEWICID END) AS NovCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.DecCYM AND p.DecCYM <= p.e THEN x.STATEWICID END) AS DecCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.JanCYM AND p.JanCYM <= p.e THEN x.STATEWICID END) AS JanCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.FebCYM AND p.FebCYM <= p.e THEN x.STATEWICID END) AS FebCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.MarCYM AND p.MarCYM <= p.e THEN x.STATEWICID END) AS MarCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.AprCYM AND p.AprCYM <= p.e THEN x.STATEWICID END) AS AprCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.MayCYM AND p.MayCYM <= p.e THEN x.STATEWICID END) AS MayCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.JunCYM AND p.JunCYM <= p.e THEN x.STATEWICID END) AS JunCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.JulCYM AND p.JulCYM <= p.e THEN x.STATEWICID END) AS JulCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.AugCYM AND p.AugCYM <= p.e THEN x.STATEWICID END) AS AugCnt,
+       COUNT(DISTINCT CASE WHEN x.PARTICIPATIONCYM = p.SepCYM AND p.SepCYM <= p.e THEN x.STATEWICID END) AS SepCnt
+           FROM scoped x, fiscal p
+           GROUP BY x.AgencyID, x.AgencyName, x.WICSTATUS, IFNULL(x.PRIORITY, ''))
 SELECT t.AgencyID, t.AgencyName, t.WicStatus, t.Priority,
        OctCnt, NovCnt, DecCnt, JanCnt, FebCnt, MarCnt, AprCnt, MayCnt, JunCnt, JulCnt, AugCnt, SepCnt,
        ROUND(1.0 * (OctCnt + NovCnt + DecCnt + JanCnt + FebCnt + MarCnt + AprCnt + MayCnt + JunCnt + JulCnt + AugCnt + SepCnt) / p.n, 2) AS AvgCnt,
@@ -49,5 +50,5 @@ SELECT t.AgencyID, t.AgencyName, t.WicStatus, t.Priority,
        IFNULL(ROUND(100.0 * JulCnt / NULLIF(SUM(JulCnt) OVER (PARTITION BY t.AgencyID, t.WicStatus), 0), 1), 0) AS JulPct,
        IFNULL(ROUND(100.0 * AugCnt / NULLIF(SUM(AugCnt) OVER (PARTITION BY t.AgencyID, t.WicStatus), 0), 1), 0) AS AugPct,
        IFNULL(ROUND(100.0 * SepCnt / NULLIF(SUM(SepCnt) OVER (PARTITION BY t.AgencyID, t.WicStatus), 0), 1), 0) AS SepPct
-FROM t, p
+FROM counted t, fiscal p
 ORDER BY CASE WHEN t.AgencyID = 'ZZZ' THEN 1 ELSE 0 END, t.AgencyID, t.WicStatus, t.Priority;

@@ -3,75 +3,72 @@ Imports WIC.Common
 
 ''' <summary>
 ''' The state office's report list (062 frmStateOfficeReportList): its caseload, enrollment, participation and redemption
-''' reports, asked of the central web services stand-in as the window asks them, and read back as the window reads them.
+''' reports and its agency check audit, asked of the central web services stand-in as the window asks them, on the rows
+''' the month end writes, and read back as the window reads them.
 ''' </summary>
 Public Class StateOfficeReportListJobTests
     Implements IClassFixture(Of WebServicesStandIn)
 
     Private ReadOnly mServices As WebServicesStandIn
+    Private ReadOnly mMonth As Date = New Date(Today.Year, Today.Month, 1)
 
     Public Sub New(services As WebServicesStandIn)
         mServices = services
         mServices.WorkOnlineAs("clinic1", "Clinic123!")
     End Sub
 
-    Private Shared Function Read(ByVal xml As String) As WIC.Reporting.ReportData
+    Private Sub Exec(ByVal sql As String, ParamArray ByVal values() As Object)
+        mServices.NewCentralHelper().ExecuteNonQuery(String.Format(sql, values))
+    End Sub
+
+    Private Shared Function ReportRows(ByVal xml As String) As DataRow()
         Dim data As New WIC.Reporting.ReportData()
         Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(xml, CType(data, Object))
-        Return data
+        Return data.GetReportData().Tables(0).Rows.Cast(Of DataRow)().ToArray()
     End Function
 
+    ''' <summary>
+    ''' Reported Participation High-Risk Outreach (uspHighRiskOutreach): the state's participants reported this month,
+    ''' by WIC status and priority, each priority's share of the status.
+    ''' </summary>
     <Fact>
-    Public Sub Probe()
-        Dim ym As String = Today.ToString("yyyyMM")
-        Dim m As Integer = Today.Month, y As Integer = Today.Year
-        Dim c = ServiceInstance.CaseLoadServices()
-        Dim calls As New List(Of KeyValuePair(Of String, Func(Of String)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("HighRisk3", Function() c.GenerateHighRiskOutReach(m, y, "", "", "", StateOfficeReportEnum.State, 3, InvokedFromTypeEnum.WIC)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("Reported2", Function() c.GenerateHighRiskOutReach(m, y, "", "", "", StateOfficeReportEnum.State, 2, InvokedFromTypeEnum.WIC)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("RdmdHiRisk", Function() c.GenerateRedeemedHighRiskPriority(m, y, "", StateOfficeReportEnum.State, InvokedFromTypeEnum.WIC)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("Projection", Function() c.GetCaseloadProjectionReportData(InvokedFromTypeEnum.WIC, m, y, "", StateOfficeReportEnum.State, "State")))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("AgeRace", Function() c.GetEnrolleesByAgeRaceReportData(ym, InvokedFromTypeEnum.WIC, "", StateOfficeReportEnum.State)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("EnrollMonthly", Function() c.GetEnrollmentMonthlyReportReportData(ym, InvokedFromTypeEnum.WIC, "", "", StateOfficeReportEnum.State)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("EstElig", Function() c.GetEstimatedEligCompRptdPartReportData(ym, InvokedFromTypeEnum.WIC, "", StateOfficeReportEnum.State)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("PkgCost", Function() c.GetFoodInstrumentPackageCostReportData(ym, InvokedFromTypeEnum.WIC, "", StateOfficeReportEnum.State)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("Minority", Function() c.GetMinorityHealthSurveyReportData(InvokedFromTypeEnum.WIC, m, y, "", StateOfficeReportEnum.State, "State")))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("ByCatPri", Function() c.GetParticipationByPriorityCategoryEthnicityReportData(ym, InvokedFromTypeEnum.WIC, "", StateOfficeReportEnum.State, "", "")))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("ProcStats", Function() c.GetParticipationProcStatsReportData(ym, InvokedFromTypeEnum.WIC, "", "", StateOfficeReportEnum.State)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("FIExp", Function() c.GetRdmdFIExpendituresReportData(ym, InvokedFromTypeEnum.WIC, "", StateOfficeReportEnum.State)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("RdmdPri", Function() c.GetRdmdParticipationPrioritySummaryReportData(ym, InvokedFromTypeEnum.WIC, "", StateOfficeReportEnum.State)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("RdmdUndup", Function() c.GetRdmdParticipationUnduplicatedYearlyReportData(ym, InvokedFromTypeEnum.WIC, "", StateOfficeReportEnum.State)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("RptUndup", Function() c.GetReportedPaticipantionUndupYearlyReportData(InvokedFromTypeEnum.WIC, m, y, "", StateOfficeReportEnum.State, "State")))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("UndupCal", Function() c.GetUnduplicatedEnrollmentYearlyCalendarReportData(ym, InvokedFromTypeEnum.WIC)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("UndupFed", Function() c.GetUnduplicatedEnrollmentYearlyFederalReportData(ym, InvokedFromTypeEnum.WIC)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("UndupSt", Function() c.GetUnduplicatedEnrollmentYearlyStateReportData(ym, InvokedFromTypeEnum.WIC)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("RedMonthly", Function() c.GetUnduplicatedRedemptionMonthlyReportData(InvokedFromTypeEnum.WIC, m, y, "", StateOfficeReportEnum.State, "State")))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("EBTRecon", Function() ServiceInstance.FoodInstrumentServices().GetEBTReconciliationData(Today.AddDays(-30), Today)))
-        calls.Add(New KeyValuePair(Of String, Func(Of String))("Voucher", Function() ServiceInstance.FinancialServices().LoadAgencyVoucherAudit("010", Today.AddDays(-30), Today)))
-        Dim log As New Text.StringBuilder()
-        For Each kv In calls
-            Try
-                Dim xml As String = kv.Value()()
-                Dim rows As String = ""
-                Try
-                    If kv.Key = "Voucher" OrElse kv.Key = "EBTRecon" Then
-                        Dim ds As New DataSet()
-                        ds.ReadXml(New IO.StringReader(xml))
-                        rows = String.Join(",", ds.Tables.Cast(Of DataTable)().Select(Function(t) t.TableName & "=" & t.Rows.Count))
-                        log.AppendLine(kv.Key & " OK " & rows)
-                        Continue For
-                    End If
-                    Dim d = Read(xml)
-                    rows = d.ReportName & " " & String.Join(",", d.GetReportData().Tables.Cast(Of DataTable)().Select(Function(t) t.TableName & "=" & t.Rows.Count))
-                Catch ex As Exception
-                    rows = "read: " & ex.Message
-                End Try
-                log.AppendLine(kv.Key & " OK " & rows)
-            Catch ex As Exception
-                log.AppendLine(kv.Key & " FAIL " & ex.Message.Replace(vbLf, " ").Substring(0, Math.Min(600, ex.Message.Length)))
-            End Try
+    Public Sub HighRiskOutreachCountsTheMonthsReportedParticipantsByPriority()
+        For Each p In {("H0000001", "1"), ("H0000002", "1"), ("H0000003", "4")}
+            Exec("INSERT INTO CASELOADCOUNT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, AGENCYID, SERVICESITEID, WICSTATUS, PRIORITY, RPTEDTHISMONTH) VALUES ({0:yyyyMM}, '{1}', '0', '010', '011', 'C', '{2}', 'Y')", mMonth, p.Item1, p.Item2)
         Next
-        IO.File.WriteAllText("/tmp/h50a-probe.txt", log.ToString())
+        Dim rows = ReportRows(ServiceInstance.CaseLoadServices().GenerateHighRiskOutReach(mMonth.Month, mMonth.Year, "", "", "", StateOfficeReportEnum.State, 3, InvokedFromTypeEnum.WIC))
+        Dim month As String = MonthName(mMonth.Month, True)
+        Assert.Equal({"ZZZ:C:1:2:66.7", "ZZZ:C:4:1:33.3"}, rows.Where(Function(r) CStr(r("WicStatus")) = "C").Select(Function(r) r("AgencyID") & ":" & r("WicStatus") & ":" & r("Priority") & ":" & r(month & "Cnt") & ":" & CDec(r(month & "Pct")).ToString("0.0")))
+    End Sub
+
+    ''' <summary>
+    ''' Unduplicated Enrollment-Yearly (Calendar Year): the calendar year's participants first enrolled this month, once
+    ''' each (the report drops its work table twice; the second drop finds none).
+    ''' </summary>
+    <Fact>
+    Public Sub UnduplicatedEnrollmentOfTheCalendarYearCountsEachParticipantOnce()
+        For Each id In {"U0000001", "U0000002"}
+            Exec("INSERT INTO CaseloadCountUndupCalendar (FiscalYear, StateWICID, EnrollPartCYM, EnrollPartAgencyID, EnrollPartWICStatus, ReportedPartCYM) VALUES ({0:yyyy}, '{1}', {0:yyyyMM}, '010', 'C', {0:yyyyMM})", mMonth, id)
+        Next
+        Dim rows = ReportRows(ServiceInstance.CaseLoadServices().GetUnduplicatedEnrollmentYearlyCalendarReportData(mMonth.ToString("yyyyMM"), InvokedFromTypeEnum.WIC))
+        Assert.Equal(2, CInt(rows.Single()(MonthName(mMonth.Month, True) & "EnrCnt")))
+    End Sub
+
+    ''' <summary>
+    ''' Agency Check Audit Report: each instrument the agency's clinics issued in the range with its participant and
+    ''' household, whether voided; each participant once in the summary.
+    ''' </summary>
+    <Fact>
+    Public Sub AgencyCheckAuditListsTheInstrumentsIssuedInTheRangeAndTheirParticipants()
+        Exec("INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, MAILCITY, ZIPCODE, HOUSEHOLDSIZE) VALUES ('A0000001', '1 Elm St', 'Springfield', '12345', 3)")
+        Exec("INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, WICSTATUS, GENDER) VALUES ('A0000011', 'A0000001', '010', '011', 'C', 'F')")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE, CREATEUSERID) VALUES (9901, 'A0000011', '010', '011', '{0:yyyy-MM-dd}', 'clinic1')", Today)
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, VOIDEDDATE) VALUES (9901, 9901, 'A9901', NULL), (9902, 9901, 'A9902', '{0:yyyy-MM-dd}')", Today)
+        Dim data As New DataSet()
+        data.ReadXml(New IO.StringReader(ServiceInstance.FinancialServices().LoadAgencyVoucherAudit("010", Today.AddDays(-1), Today)))
+        Assert.Equal({"A9901:A0000011:Springfield:N", "A9902:A0000011:Springfield:Y"}, data.Tables("AgencyVouchersAudit").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("MemberID")) = "A0000011").
+            Select(Function(r) r("VoucherSerialNumber") & ":" & r("MemberID") & ":" & r("HouseholdCity") & ":" & r("VoidFlag")))
+        Assert.Equal({"A0000011:3"}, data.Tables("VoucherAuditParticipants").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("MemberID")) = "A0000011").Select(Function(r) r("MemberID") & ":" & r("HouseholdSize")))
     End Sub
 
 End Class
