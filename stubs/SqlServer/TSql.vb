@@ -1116,8 +1116,8 @@ Friend Module TSql
 
     ''' <summary>
     ''' T-SQL compares a string with a number as numbers (RIGHT(m, 2) >= 10), SQLite a function's text as greater than
-    ''' any number: a string function or a bracketed string expression compared with a number literal (or BETWEEN two)
-    ''' is made a number (0 + f(...), 0 + (STR(y, 4) + m)).
+    ''' any number: a string function, a bracketed string expression or a chain of strings (C.ReportYear + C.ReportMonth)
+    ''' compared with a number literal (or BETWEEN two) is made a number (0 + f(...), 0 + (STR(y, 4) + m), 0 + y || m).
     ''' </summary>
     Private Sub NumberComparison(ByVal L As List(Of Tok), ByVal ctx As IRewriteContext)
         Dim k As Integer = 0
@@ -1128,7 +1128,8 @@ Friend Module TSql
                 Dim f As Integer = -1
                 If L(rs).Kind = TK.Num AndAlso IsOperandEnd(L(le)) Then f = OperandStart(L, le)
                 If L(le).Kind = TK.Num Then f = rs
-                If f >= 0 AndAlso (L(f).Kind = TK.LParen OrElse L(f).Kind = TK.Word AndAlso NextSig(L, f) < L.Count AndAlso L(NextSig(L, f)).Kind = TK.LParen) AndAlso IsStringy(L, f, OperandEnd(L, f), ctx) Then
+                If f >= 0 AndAlso (L(f).Kind = TK.LParen OrElse L(f).Kind = TK.Word AndAlso NextSig(L, f) < L.Count AndAlso L(NextSig(L, f)).Kind = TK.LParen OrElse
+                        PrevSig(L, f) > 0 AndAlso L(PrevSig(L, f)).Kind = TK.Op AndAlso L(PrevSig(L, f)).Text = "||") AndAlso IsStringy(L, f, OperandEnd(L, f), ctx) Then
                     ' the last of a chain a || b: the whole chain is the number (|| binds before +)
                     While f < k AndAlso PrevSig(L, f) > 0 AndAlso L(PrevSig(L, f)).Kind = TK.Op AndAlso L(PrevSig(L, f)).Text = "||"
                         f = OperandStart(L, PrevSig(L, PrevSig(L, f)))

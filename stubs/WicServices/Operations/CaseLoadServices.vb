@@ -4,7 +4,8 @@
 ' IncomeEligibility, ClinicActivity, rptdParticipationWicUnDupli, FIRedemption, CompPrenatalPostpartumCert,
 ' ReportedParticipationVersusCaseloadAssigned, CaseloadAssignedCompEnroll; the report list's caseload, enrollment,
 ' participation and redemption reports: RPTRdmdRptdOutreach, RdmdParticipationHiRiskPriorityGoal, CaseloadProjection,
-' EnrolleesByAgeRace, EnrollmentMonthly, ... UnduplicatedRedemptionMonthly), each given what the caller sends.
+' EnrolleesByAgeRace, EnrollmentMonthly, ... UnduplicatedRedemptionMonthly), each given what the caller sends (the window's
+' agency, state or all as the class's own report-by numbers where it has them: EnrolleesByAgeRace).
 
 Imports WIC.CaseloadMgmt
 
@@ -57,7 +58,7 @@ Namespace Global.WicServicesStandIn.Operations
         End Function
 
         Public Function GetEnrolleesByAgeRaceReportData(ByVal selectedYearMonth As String, ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedAgency As String, ByVal reportBY As Integer) As WIC.Reporting.ReportData
-            Return New EnrolleesByAgeRace() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .SelectedAgency = selectedAgency, .sReportBy = reportBY, .ReportBy = reportBY}.GetReportData()
+            Return New EnrolleesByAgeRace() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .SelectedAgency = selectedAgency, .sReportBy = If(reportBY = WIC.Common.StateOfficeReportEnum.Agency, EnrolleesByAgeRace.giRPT_BY_AGENCY, If(reportBY = WIC.Common.StateOfficeReportEnum.State, EnrolleesByAgeRace.giRPT_BY_STATE, EnrolleesByAgeRace.giRPT_BY_ALL)), .ReportBy = reportBY}.GetReportData()
         End Function
 
         Public Function GetEnrollmentMonthlyReportReportData(ByVal selectedYearMonth As String, ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedAgencyId As String, ByVal selectedServiceSiteId As String, ByVal reportBy As WIC.Common.StateOfficeReportEnum) As WIC.Reporting.ReportData
