@@ -71,4 +71,21 @@ Public Class StateOfficeReportListJobTests
         Assert.Equal({"A0000011:3"}, data.Tables("VoucherAuditParticipants").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("MemberID")) = "A0000011").Select(Function(r) r("MemberID") & ":" & r("HouseholdSize")))
     End Sub
 
+    ''' <summary>
+    ''' Caseload Management Projection System and Enrollment Monthly at the state: the month's projection figures the
+    ''' month end wrote for the agency (its year and month kept as text), and the participants enrolled this month.
+    ''' </summary>
+    <Fact>
+    Public Sub TheCaseloadReportsShowTheMonthsFiguresOfTheState()
+        Exec("INSERT INTO CaseLoadProjection (AgencyID, ServiceSiteId, ReportYear, ReportMonth, EnrollmentCountISS, RptdPartISS) VALUES ('010', '011', '{0:yyyy}', '{0:MM}', 7, 5)", mMonth)
+        For Each id In {"E0000001", "E0000002"}
+            Exec("INSERT INTO CASELOADCOUNTENROLLMENT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, AGENCYID, SERVICESITEID, WICSTATUS, PRIORITY, ENROLLEDTHISMONTH) VALUES ({0:yyyyMM}, '{1}', '0', '010', '011', 'C', '3', 'Y')", mMonth, id)
+        Next
+        Dim month As String = MonthName(mMonth.Month, True)
+        Dim projection = ReportRows(ServiceInstance.CaseLoadServices().GetCaseloadProjectionReportData(InvokedFromTypeEnum.WIC, mMonth.Month, mMonth.Year, "", StateOfficeReportEnum.State, "State"))
+        Assert.Equal({"010:7.00"}, projection.Where(Function(r) CStr(r("LineNumber")) = "03").Select(Function(r) r("AgencyId") & ":" & CDec(r(month & "Cnt")).ToString("0.00")))
+        Dim enrollment = ReportRows(ServiceInstance.CaseLoadServices().GetEnrollmentMonthlyReportReportData(mMonth.ToString("yyyyMM"), InvokedFromTypeEnum.StateOffice, "", "", StateOfficeReportEnum.State))
+        Assert.Equal({"ZZZ:C:3:2"}, enrollment.Select(Function(r) r("AgencyId") & ":" & r("WicStatus") & ":" & r("Priority") & ":" & r(month & "Cnt")))
+    End Sub
+
 End Class

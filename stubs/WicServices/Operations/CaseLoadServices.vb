@@ -5,7 +5,8 @@
 ' ReportedParticipationVersusCaseloadAssigned, CaseloadAssignedCompEnroll; the report list's caseload, enrollment,
 ' participation and redemption reports: RPTRdmdRptdOutreach, RdmdParticipationHiRiskPriorityGoal, CaseloadProjection,
 ' EnrolleesByAgeRace, EnrollmentMonthly, ... UnduplicatedRedemptionMonthly), each given what the caller sends (the window's
-' agency, state or all as the class's own report-by numbers where it has them: EnrolleesByAgeRace).
+' agency, state or all as the class's own report-by numbers where it has them: EnrolleesByAgeRace; the state as
+' EnrollmentMonthly's statewide rows, AllAgencies).
 
 Imports WIC.CaseloadMgmt
 
@@ -62,7 +63,7 @@ Namespace Global.WicServicesStandIn.Operations
         End Function
 
         Public Function GetEnrollmentMonthlyReportReportData(ByVal selectedYearMonth As String, ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedAgencyId As String, ByVal selectedServiceSiteId As String, ByVal reportBy As WIC.Common.StateOfficeReportEnum) As WIC.Reporting.ReportData
-            Return New EnrollmentMonthly() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .SelectedAgencyId = selectedAgencyId, .SelectedServiceSiteId = selectedServiceSiteId, .ReportBy = reportBy}.GetReportData()
+            Return New EnrollmentMonthly() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .SelectedAgencyId = selectedAgencyId, .SelectedServiceSiteId = selectedServiceSiteId, .ReportBy = If(reportBy = WIC.Common.StateOfficeReportEnum.State, WIC.Common.StateOfficeReportEnum.AllAgencies, reportBy)}.GetReportData()
         End Function
 
         Public Function GetEstimatedEligCompRptdPartReportData(ByVal selectedYearMonth As String, ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedAgencyId As String, ByVal reportBY As WIC.Common.StateOfficeReportEnum) As WIC.Reporting.ReportData
