@@ -137,13 +137,13 @@ Namespace Global.WicServicesStandIn.Operations
                 "JOIN MEMBER m ON m.STATEWICID = fs.STATEWICID LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID " &
                 "LEFT JOIN COUNTY c ON c.COUNTYCD = h.COUNTYCD LEFT JOIN SERVICESITE s ON s.AGENCYID = fs.AGENCYID AND s.SERVICESITEID = fs.SERVICESITEID " &
                 "LEFT JOIN INCOMECONTACT ic ON ic.STATEWICID = m.STATEWICID AND ic.SCREENDATE = (SELECT MAX(i2.SCREENDATE) FROM INCOMECONTACT i2 WHERE i2.STATEWICID = m.STATEWICID) " &
-                "WHERE fs.AGENCYID = @p0 AND date(fs.ISSUEDDATE) BETWEEN @p1 AND @p2 "
+                "WHERE fs.AGENCYID = @p0 AND fs.ISSUEDDATE >= @p1 AND fs.ISSUEDDATE < @p2 "
             Fill(data.Tables("AgencyVouchersAudit"), "SELECT f.SERIALNO AS VoucherSerialNumber, " & String.Format(Columns, "h.ZIPCODE AS HouseholdZip", "IncomeAmount", "MedicalAid") &
-                 ", s.SERVICESITENAME AS IssueClinic " & Tables & "ORDER BY fs.ISSUEDDATE, f.SERIALNO", Agencyid, StartDate.ToString("yyyy-MM-dd"), EndDate.ToString("yyyy-MM-dd"))
+                 ", s.SERVICESITENAME AS IssueClinic " & Tables & "ORDER BY fs.ISSUEDDATE, f.SERIALNO", Agencyid, StartDate.Date, EndDate.Date.AddDays(1))
             Fill(data.Tables("VoucherAuditParticipants"), "SELECT " & String.Format(Columns, "h.ZIPCODE AS HouseholdZipCode", "AnnualIncome", "Medicaid") & Tables &
-                 "AND fs.ISSUEDDATE = (SELECT MAX(f2s.ISSUEDDATE) FROM FOODINSTRUMENTSET f2s WHERE f2s.STATEWICID = fs.STATEWICID AND f2s.AGENCYID = @p0 AND date(f2s.ISSUEDDATE) BETWEEN @p1 AND @p2) " &
+                 "AND fs.ISSUEDDATE = (SELECT MAX(f2s.ISSUEDDATE) FROM FOODINSTRUMENTSET f2s WHERE f2s.STATEWICID = fs.STATEWICID AND f2s.AGENCYID = @p0 AND f2s.ISSUEDDATE >= @p1 AND f2s.ISSUEDDATE < @p2) " &
                  "AND f.FOODINSTRUMENTID = (SELECT MIN(f3.FOODINSTRUMENTID) FROM FOODINSTRUMENT f3 WHERE f3.FOODINSTRUMENTSETID = fs.FOODINSTRUMENTSETID) " &
-                 "ORDER BY s.SERVICESITENAME, m.STATEWICID", Agencyid, StartDate.ToString("yyyy-MM-dd"), EndDate.ToString("yyyy-MM-dd"))
+                 "ORDER BY s.SERVICESITENAME, m.STATEWICID", Agencyid, StartDate.Date, EndDate.Date.AddDays(1))
             Return data
         End Function
 
