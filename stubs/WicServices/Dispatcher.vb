@@ -62,6 +62,7 @@ Namespace Global.WicServicesStandIn
             {"SystemService.IsClinicsUsedByAnotherUser", "IsClinicUsedByAnotherUser"},
             {"SystemService.RecordStaffActivity", "RecordStaffTask"},
             {"CalendarServices.IsApptScheduledForDuration", "AppointmentsScheduledForResourceDateTimeDuration"},
+            {"CalendarServices.MarkEnrollmentKept", "MarkClassEnrollmentKept"},
             {"DirectDistributionServices.SaveGroceryListTrans", "SaveDirectDistTrans"},
             {"VendorServices.GetAllUPCsWithDI", "GetAllUPCsWithADistributionID"},
             {"VendorServices.GetSelectedVendorWithZone", "GetSelectedVendorWithZones"},

@@ -8,7 +8,8 @@
 ' cardholders in EBTPROXYDATA (055 EBTProxy); an EBT issuance's benefit message (009 EBTIssuanceSender, F5), sent to the
 ' processor by 055's ParticipantManager and answered as the reply's data set XML, which the sender reads; the Enrollees by
 ' County/Municipality report (062 frmEnrolleesbyCounty) over 055 EnrolleesByCountyMunicipality and the BMI report (062
-' frmStateOfficeReportList) over 055 WeightStatusBMIReport.
+' frmStateOfficeReportList) over 055 WeightStatusBMIReport; the folder's certification history and a certification's
+' details (062 ctlCertificationHistory, frmCertificationDetails) over 055 CertificationHistory.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -180,6 +181,14 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function LoadBMI(ByVal ReportingCYM As String) As WIC.Participant.dsWeightStatusBMIData
             Return New WIC.Participant.WeightStatusBMIReport(ReportingCYM).LoadBMI()
+        End Function
+
+        Public Function GetCertificationHistory(ByVal StateWicID As String) As WIC.Participant.dsCertificationHistory
+            Return New WIC.Participant.CertificationHistory(New WIC.Participant.dsCertificationHistory()).GetCertificationHistory(StateWicID)
+        End Function
+
+        Public Function GetCertificationDetail(ByVal CertificationID As Integer) As WIC.Participant.dsCertificationHistory
+            Return New WIC.Participant.CertificationHistory(New WIC.Participant.dsCertificationHistory()).GetCertificationDetail(CertificationID)
         End Function
 
     End Class
