@@ -183,8 +183,9 @@ Namespace Global.WicServicesStandIn.Operations
             Return New WIC.Participant.WeightStatusBMIReport(ReportingCYM).LoadBMI()
         End Function
 
-        Public Function GetCertificationHistory(ByVal StateWicID As String) As WIC.Participant.dsCertificationHistory
-            Return New WIC.Participant.CertificationHistory(New WIC.Participant.dsCertificationHistory()).GetCertificationHistory(StateWicID)
+        ''' <summary>The member's certification history, as the object (compressed) that the agent reads back into its typed data set.</summary>
+        Public Function GetCertificationHistory(ByVal StateWicID As String) As String
+            Return WIC.Common.ObjectTranslator.toXML(New WIC.Participant.CertificationHistory(New WIC.Participant.dsCertificationHistory()).GetCertificationHistory(StateWicID), True)
         End Function
 
         Public Function GetCertificationDetail(ByVal CertificationID As Integer) As WIC.Participant.dsCertificationHistory
