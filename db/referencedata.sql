@@ -1049,6 +1049,10 @@ INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID
 INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active, CREATEUSERID, CREATEDTTM) VALUES ('C', '1', '1', '4', 'N', 4, 0, 4, 4, 4, 2, 1, 1, 'F', 'Y', 'setup', '2024-01-01');
 INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active, CREATEUSERID, CREATEDTTM) VALUES ('C', '1', '2', '4', 'N', 36, 0, 36, 36, 36, 36, 12, 12, 'F', 'Y', 'setup', '2024-01-01');
 INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active, CREATEUSERID, CREATEDTTM) VALUES ('I', '1', 'A', '4', 'N', 9, 0, 9, 9, 9, 9, 1, 1, 'F', 'Y', 'setup', '2024-01-01');
+-- F1 Edit Food Item: the women's milk (pregnant, breastfeeding, postpartum) takes a special prescription above the 4
+-- gallons of their food package, up to 6 (MaxRX over MaxQty: 009 frmFoodPrescriptionEditItem asks for one and lists
+-- its reasons, frmFoodPrescriptionItemSpecRX offers the SPECIALRXREASON reasons, the category check allows it).
+UPDATE BaseFoodCategoryLimits SET MaxRX = 6 WHERE BASEFOODCATEGORYID = '1' AND WICSTATUS IN ('P', 'B', 'N');
 -- REFERENCEDICTIONARY FoodItemDistribution: how a food's packages are spread over the months of a prescription (the
 -- limits' Distribution, 009 FoodItemDistributor by the codes of 046 Enums.FoodItemDistribution).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('FoodItemDistribution', 'F', 'Remainder in the first month', 1, 'Y', 'Y', 'N');
