@@ -5473,22 +5473,6 @@ CREATE TABLE V_MANUFACTURERBRANDTYPE (
     PRIMARY KEY (MANUFACTURERBRANDTYPEID)
 );
 
--- V_MULTIUSE_BREASTPUMP_DETAIL_LIST (a view in the product; a table here): WIC/Inventory/Mapping/MultiuseBreastpumpDetailListItemMapping.vb
-CREATE TABLE V_MULTIUSE_BREASTPUMP_DETAIL_LIST (
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    BreastPumpId varchar(20) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUse varchar(135) NULL,
-    SubClassType varchar(135) NULL,
-    Status varchar(1) NULL,
-    InventoryStatus varchar(559) NULL
-);
-
 -- V_ORDERITEM_DETAILS (a view in the product; a table here): WIC/Inventory/Mapping/OrderItemReportListItemMapping.vb
 CREATE TABLE V_ORDERITEM_DETAILS (
     OrderNumber int NULL,
@@ -12100,6 +12084,31 @@ FROM INVENTORYITEM it
 JOIN INVENTORY inv ON inv.INVENTORYID = it.INVENTORYID
 JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = it.INVENTORYLOCATIONID
 LEFT JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE
+LEFT JOIN REFERENCEDICTIONARY ds ON ds.CATEGORY = 'INVITEMSTATUS' AND ds.EXTERNALID = it.STATUS;
+
+-- V_MULTIUSE_BREASTPUMP_DETAIL_LIST as the view it is in the product (it was an empty table): 051 WIC/Inventory/Mapping/MultiuseBreastpumpDetailListItemMapping.vb
+-- (InventoryManager.GetMultipleUseBreastpumpDetailListItems: 025 Breastfeeding Inventory Reports > Multiple-use Breast
+-- Pump Detail Listing). In the product a view: each tracked item (INVENTORYITEM) of a multi-user breast pump (PRODUCT
+-- sub class P, sub class use M) with the clinic and agency of the location it sits at (INVENTORYLOCATION, LOCATION,
+-- SERVICESITE, AGENCY), its manufacturer, brand and type, its sub class use and type and its status with their
+-- dictionary descriptions (INVPDCTSUBCLASSUSE, INVPDCTSUBCLASSTYPE, INVITEMSTATUS; the code where there is none).
+CREATE VIEW V_MULTIUSE_BREASTPUMP_DETAIL_LIST AS
+SELECT l.ServiceSiteID AS ServiceSiteId, ss.SERVICESITENAME AS ServiceSiteName, l.AgencyID AS AgencyId, a.NAME AS AgencyName,
+       it.SERIALNBR AS BreastPumpId, m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SubClassUse, COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SubClassType,
+       it.STATUS AS Status, COALESCE(ds.DESCRIPTION, it.STATUS) AS InventoryStatus
+FROM INVENTORYITEM it
+JOIN INVENTORY inv ON inv.INVENTORYID = it.INVENTORYID
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID AND p.SUBCLASS = 'P' AND p.SUBCLASSUSE = 'M'
+LEFT JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = it.INVENTORYLOCATIONID
+LEFT JOIN LOCATION l ON l.LocationID = il.LOCATIONID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = l.AgencyID AND ss.SERVICESITEID = l.ServiceSiteID
+LEFT JOIN AGENCY a ON a.AGENCYID = l.AgencyID
 LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
 LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
 LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
