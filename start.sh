@@ -3,7 +3,7 @@
 # WicSessionManager (the login, then the tray) and the requested program. A clinic works offline against its local
 # database; a state office (mode "state") works online through the web services on the central database.
 # Usage: ./start.sh [program.exe [argument...]]   (default ParticipantList.exe clinic; e.g. ./start.sh VendorList.exe state,
-# ./start.sh MasterCalendar.exe 000 state: the program's arguments, the session's mode among them)
+# ./start.sh MasterCalendar.exe 010 state: the program's arguments, the session's mode among them)
 set -euo pipefail
 cd "$(dirname "$0")"
 
