@@ -9,10 +9,6 @@ Imports System.Data.SqlClient
 Public Class frmMARSetInitialValues
 	Inherits DRALENIA.BPDS.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Grid column names are looked up without regard to case, so "CurrentMar" finds the designer
-    ''' column "CurrentMAR".
-    ''' </summary>
     Private Class dgvCols
         Public Shared PeerGroup As String = "PeerGroup"
         Public Shared Cat As String = "Cat"
@@ -169,7 +165,7 @@ Public Class frmMARSetInitialValues
         HelpProvider1.SetHelpKeyword(Me, "24900")
 
         Try
-            dgvInitialMARValues.Columns("CurrentMar").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+            dgvInitialMARValues.Columns("CurrentMAR").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
             btnSave.Enabled = False
             mMARCats = New EBTMARCats(GetMissingIntialMarCategories())
             LoadPeerGroupCombo()
