@@ -20,9 +20,8 @@ Namespace Mapping
 			Dim map As New FieldMappings
 			With map
 				.TableName = "VENDORCIVILMONEYPENALTY"
-				' CMPID is flagged True and tagged StoreProcedure, whereas InvAuditInvoiceMapping
-				' tags its id Identity instead.
-				.Add(New FieldMapping("CMPID", "CIVILMONEYPENALTYID", True, "Int32", DataType.DbInt, 0, FieldMapping.FieldTypeEnum.StoreProcedure))
+				' CMPID is the key; SaveCivilMoneyPenalty sets it to its follow-up activity's id.
+				.Add(New FieldMapping("CMPID", "CIVILMONEYPENALTYID", True, "Int32", DataType.DbInt, 0))
 				.Add(New FieldMapping("VendorId", "VENDORID", False, "String", DataType.DbString, 6))
 				' DisqDays and DAYSDQ match CivilMoneyPenaltyListItemMapping, so the list view and
 				' this table share property names for the same data.
