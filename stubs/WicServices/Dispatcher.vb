@@ -35,7 +35,7 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices", {GetType(WIC.Participant.ParticipantManager), GetType(WIC.Participant.ParticipantSearch), GetType(WIC.Participant.InterviewAgencyManager), GetType(WIC.Participant.NutritionAssessmentManager)}},
             {"SecurityServices", {GetType(WIC.Security.SecurityManager)}},
             {"SystemService", {GetType(WIC.Utilities.SystemManager)}},
-            {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager), GetType(WIC.Vendor.ViolationTypeManagement), GetType(WIC.Vendor.ViolationClassification), GetType(WIC.Vendor.ViolationAlert)}},
+            {"VendorServices", {GetType(WIC.ServiceAgents.VendorServices.VendorService), GetType(WIC.Vendor.VendorManager), GetType(WIC.Vendor.ViolationTypeManagement), GetType(WIC.Vendor.ViolationClassification), GetType(WIC.Vendor.ViolationAlert), GetType(WIC.Common.RemoteCommunication)}},
             {"VendorAlertService", {GetType(WIC.Vendor.VendorAlertDataManager)}}
         }
 
@@ -68,7 +68,11 @@ Namespace Global.WicServicesStandIn
             {"VendorServices.GetZones", "GetZone"},
             {"VendorServices.SaveVendorZones", "SaveVendorZone"},
             {"VendorServices.SendLetters", "SaveLettersSent"},
-            {"VendorServices.UpdateViolationForViolationAlertFlag", "UpdateViolationAlertFlag"}
+            {"VendorServices.UpdateViolationForViolationAlertFlag", "UpdateViolationAlertFlag"},
+            {"VendorServices.SaveClaim", "SaveVendorClaim"},
+            {"VendorServices.SaveRecission", "SaveRescission"},
+            {"SystemService.SaveAddressRecord", "SaveAddress"},
+            {"SystemService.SaveAddressCrossRefRecord", "SaveAddressCrossRef"}
         }
 
         ''' <summary>The client proxies' operations by service and operation name: what the client sends and reads.</summary>

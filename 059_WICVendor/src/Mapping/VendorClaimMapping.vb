@@ -16,7 +16,7 @@ Public Class VendorClaimMapping
 
             ' The property is VendorClaimID but the column is CLAIMID. Claim items reach this key
             ' through their own VENDORCLAIMID column.
-            .Add(New FieldMapping("VendorClaimID", "CLAIMID", True, "Int32", DataType.Decimal, 0, FieldMapping.FieldTypeEnum.Identity))
+            .Add(New FieldMapping("VendorClaimID", "CLAIMID", True, "Int32", DataType.Decimal, 0))
             .Add(New FieldMapping("VendorId", "VENDORID", False, "String", DataType.String, 6))
             .Add(New FieldMapping("ClaimDate", "CLAIMDATE", False, "Date", DataType.DateTime, 0))
             ' The only Decimal in this mapping with a length, which is 6.

@@ -412,6 +412,17 @@ Namespace Global.WicServicesStandIn.Operations
             Return String.Join(",", values)
         End Function
 
+        ''' <summary>The compliance buy investigator of an id (064 frmCompleteComplianceBuy reads the Name of the investigator of
+        ''' a returned buy's first check): the vendor manager's investigators, that one's row.</summary>
+        Public Function GetComplianceBuyInvestigatorByID(ByVal InvestigatorID As Integer) As DataTable
+            Dim investigators As DataTable = New WIC.Vendor.VendorManager().GetComplianceBuyInvestigators()
+            Dim investigator As DataTable = investigators.Clone()
+            For Each row As DataRow In investigators.Select("ComplianceBuyInvestigatorID = " & InvestigatorID)
+                investigator.ImportRow(row)
+            Next
+            Return investigator
+        End Function
+
     End Class
 
 End Namespace
