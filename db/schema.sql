@@ -10552,18 +10552,22 @@ JOIN FOODDISTRIBUTIONITEM f ON f.DISTRIBUTIONITEMID = p.DISTRIBUTIONITEMID
 LEFT JOIN VENDOR v ON v.VENDORID = p.VENDORID
 LEFT JOIN V_FOODBASKETITEMS b ON b.PEERGROUP = v.PEERGROUP AND b.DISTRIBUTIONITEMID = p.DISTRIBUTIONITEMID;
 
--- V_VENDOR_MONITORING_REPORTITEMS (a view in the product; a table here): Mapping/VendorMonitoringReportListItemMapping.vb
-CREATE TABLE V_VENDOR_MONITORING_REPORTITEMS (
-    StaffName varchar(10) NULL,
-    VendorId varchar(6) NULL,
-    VendorName varchar(50) NULL,
-    VisitType varchar(135) NULL,
-    VisitDate datetime NULL,
-    VisitReason varchar(135) NULL,
-    ViolationDescription varchar(135) NULL,
-    SanctionPoints int NULL,
-    MonitoringVisitId int NULL
-);
+-- V_VENDOR_MONITORING_REPORTITEMS: Mapping/VendorMonitoringReportListItemMapping.vb (the Vendor Monitoring report); each
+-- monitoring visit with its vendor, its monitor, its event's description, its reasons and each violation it recorded.
+CREATE VIEW V_VENDOR_MONITORING_REPORTITEMS AS
+SELECT mr.NAME AS StaffName, mv.VENDORID AS VendorId, v.TRADENAME AS VendorName, e.DESCRIPTION AS VisitType,
+       mv.VISITDATE AS VisitDate,
+       (SELECT GROUP_CONCAT(d.DESCRIPTION, ', ') FROM MONITORINGVISITREASON r
+        JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'MONITORVISITREASON' AND d.EXTERNALID = r.REASONCODE
+        WHERE r.MONITORINGVISITID = mv.MONITORINGVISITID) AS VisitReason,
+       vt.DESCRIPTION AS ViolationDescription, vi.SANCTIONPOINTS AS SanctionPoints, mv.MONITORINGVISITID AS MonitoringVisitId
+FROM MONITORINGVISIT mv
+LEFT JOIN VENDOR v ON v.VENDORID = mv.VENDORID
+LEFT JOIN MONITORRESOURCE mr ON mr.MONITORRESOURCEID = mv.MonitorResourceID
+LEFT JOIN EVENT e ON e.EVENTID = mv.MONITORINGVISITID
+LEFT JOIN EVENTRELATIONSHIP er ON er.EVENTID = mv.MONITORINGVISITID
+LEFT JOIN VIOLATION vi ON vi.VIOLATIONID = er.FOLLOWUPACTIVITYID
+LEFT JOIN VIOLATIONTYPE vt ON vt.CATEGORY = vi.CATEGORY AND vt.VIOLATIONTYPEID = vi.VIOLATIONTYPEID;
 
 -- V_VENDOR_MONITORING_SUBREPORTITEMS (a view in the product; a table here): Mapping/VendorViolationPointsListItemMapping.vb
 CREATE TABLE V_VENDOR_MONITORING_SUBREPORTITEMS (
@@ -10670,17 +10674,15 @@ CREATE TABLE V_VENDOR_WITHOUT_MONITORING_REPORTITEMS (
     StartDate datetime NULL
 );
 
--- V_VIOLATION_SUMMARY (a view in the product; a table here): Mapping/ViolationSummaryListItemMapping.vb
-CREATE TABLE V_VIOLATION_SUMMARY (
-    VendorId varchar(6) NULL,
-    VendorName varchar(50) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    SanctionPoints int NULL,
-    ViolationDescription varchar(135) NULL,
-    OccurredDate datetime NULL,
-    ApplyUpTo datetime NULL
-);
+-- V_VIOLATION_SUMMARY: Mapping/ViolationSummaryListItemMapping.vb (the Violation Summary report); each violation of a
+-- vendor with its type's description, its sanction points, the date it occurred and the date its points apply up to.
+CREATE VIEW V_VIOLATION_SUMMARY AS
+SELECT vi.VENDORID AS VendorId, v.TRADENAME AS VendorName, NULL AS AgencyId, NULL AS AgencyName,
+       vi.SANCTIONPOINTS AS SanctionPoints, vt.DESCRIPTION AS ViolationDescription, vi.OCCURREDDATE AS OccurredDate,
+       vi.APPLYUPTO AS ApplyUpTo
+FROM VIOLATION vi
+LEFT JOIN VENDOR v ON v.VENDORID = vi.VENDORID
+LEFT JOIN VIOLATIONTYPE vt ON vt.CATEGORY = vi.CATEGORY AND vt.VIOLATIONTYPEID = vi.VIOLATIONTYPEID;
 
 -- V_VOUCHER_BATCH_VIEW (059 Mapping/VoucherBatchViewItemMapping.vb; 040 frmVRLocateBatch): each voucher batch with its
 -- vendor's name and its status (STATUSCD O, C, P) as Locate Batch names it: Open, Closed, Posted.

@@ -1,0 +1,106 @@
+Imports DRALENIA.BPDS.DataAccess
+Imports WIC.ServiceAgents
+Imports WIC.Vendor
+
+''' <summary>
+''' The VendorFolder Event Log's sanctions and follow-ups (036/064) and the VendorList vendor reports (040) that read
+''' what they save, through the programs' SOAP clients as their windows call them, against the central web services
+''' stand-in and its database.
+''' </summary>
+Public Class VendorEventsAndReportsJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    ''' <summary>VF2 Civil Money Penalty > OK (036 frmCivilMoneyPenalty): the penalty is saved under its follow-up activity's id and read back by it.</summary>
+    <Fact>
+    Public Sub ACivilMoneyPenaltyIsSavedUnderItsActivity()
+        Dim request As String = String.Empty
+        Call New Translator().toXML(New CivilMoneyPenalty With {.VendorID = "541", .PenaltyDate = Date.Today, .PenaltyAssessed = 250D, .DisqDays = 10, .StaffMember = "CLINIC1"}, request)
+        Dim activity As New FollowupActivity
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveCivilMoneyPenalty(Date.Today, 0, False, request), CType(activity, DRALENIA.BPDS.BusinessObject))
+        Dim penalty As New CivilMoneyPenalty
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetCivilMoneyPenaltyByID(activity.FollowUpActivityId), CType(penalty, DRALENIA.BPDS.BusinessObject))
+
+        Assert.Equal(250D, penalty.PenaltyAssessed)
+        Assert.Equal(10, penalty.DisqDays)
+    End Sub
+
+    ''' <summary>VF2 Event Log > Claims > Claim > OK (064 frmClaim): the claim is saved with its event.</summary>
+    <Fact>
+    Public Sub AClaimIsSaved()
+        Dim request As String = String.Empty
+        Call New Translator().toXML(New VendorClaim With {.VendorID = "543", .ClaimDate = Date.Today, .ClaimAssessed = 75.5D, .StaffMember = "CLINIC1", .ClaimReason = "1", .Note = "Overcharge"}, request)
+        Dim saved As New VendorEvent
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveClaim(Date.Today, "Claim", request), CType(saved, DRALENIA.BPDS.BusinessObject))
+
+        Assert.Equal(75.5D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT CLAIMASSESSED FROM VENDORCLAIM WHERE VENDORID = '543'")))
+        Assert.True(saved.EventId > 0)
+    End Sub
+
+    ''' <summary>VF2 Event Log > Sanctions > Rescission > OK (064 frmRescission): the rescission is saved with its follow-up activity.</summary>
+    <Fact>
+    Public Sub ARescissionIsSaved()
+        Dim request As String = String.Empty
+        Call New Translator().toXML(New Rescission With {.VendorID = "544", .RescissionDate = Date.Today, .RescissionAmount = 40D, .StaffMember = "CLINIC1", .Note = "Paid back"}, request)
+        Dim activity As New FollowupActivity
+        Call New Translator().fromXML(ServiceInstance.VendorServices.SaveRecission(Date.Today, 0, False, request), CType(activity, DRALENIA.BPDS.BusinessObject))
+
+        Assert.Equal(40D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT RESCISSIONAMOUNT FROM VENDORRESCISSION WHERE VENDORID = '544'")))
+        Assert.True(activity.FollowUpActivityId > 0)
+    End Sub
+
+    ''' <summary>VF2 Compliance Investigation Completed: the investigator of a returned buy's check is read by id, by name.</summary>
+    <Fact>
+    Public Sub AComplianceBuyInvestigatorIsReadById()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO ComplianceBuyInvestigator (ComplianceBuyInvestigatorID, FirstName, LastName) VALUES (545, 'Ann', 'Buyer')")
+        central.ExecuteNonQuery("INSERT INTO ComplianceBuyInvestigator (ComplianceBuyInvestigatorID, FirstName, LastName) VALUES (546, 'Bob', 'Shopper')")
+        Dim investigator As DataTable = ServiceInstance.VendorServices.GetComplianceBuyInvestigatorByID(546)
+
+        Assert.Equal(1, investigator.Rows.Count)
+        Assert.Equal("Bob Shopper", investigator.Rows(0).Item("Name"))
+    End Sub
+
+    ''' <summary>VF1 a shared address edited (061 frmAddressManager): the old address is kept as a new record and a sharer's cross reference is moved onto it.</summary>
+    <Fact>
+    Public Sub ASharedAddressIsKeptForASharerNotTicked()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (5471, 'VENDOR', '547', 1, 'Mail', 'Y')")
+        Dim addressId As Integer = WIC.LocalCache.ServiceInstance.SystemServices.SaveAddressRecord(0, "9 Old Road", "", "Springfield", "ZZ", "123450000", "", "")
+        Call WIC.LocalCache.ServiceInstance.SystemServices.SaveAddressCrossRefRecord(5471, "VENDOR", "547", addressId, "Mail", "Y")
+
+        Assert.Equal("9 Old Road", central.ExecuteScalar("SELECT Address1 FROM Address WHERE AddressID = " & addressId))
+        Assert.Equal(CLng(addressId), CLng(central.ExecuteScalar("SELECT AddressID FROM AddressCrossRef WHERE AddressCrossRefID = 5471")))
+    End Sub
+
+    ''' <summary>
+    ''' Vendor reports (040 frmVendorReports): a monitoring visit with a violation is listed by Vendor Monitoring with its
+    ''' monitor, reason and violation, and its violation by Violation Summary.
+    ''' </summary>
+    <Fact>
+    Public Sub AMonitoringVisitAndItsViolationAreReported()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('548', 'Birch Foods', '3')")
+        central.ExecuteNonQuery("INSERT INTO VIOLATIONTYPE (CATEGORY, VIOLATIONTYPEID, DESCRIPTION, SANCTIONPOINTS, ACTIVE, CLASSIFICATION) VALUES ('State', '98', 'Expired food on shelf', 4, 'Y', 'B')")
+        Dim visit As New MonitoringVisit With {.VendorId = "548", .MonitorResourceID = 1, .VisitDate = New Date(2026, 11, 3)}
+        visit.ReasonsForVisit.Add(New MonitoringVisitReason With {.ReasonCode = "2"})
+        visit.Violations.Add(New Violation With {.VendorId = "548", .Category = "State", .ViolationTypeCode = "98", .IdentifiedDate = visit.VisitDate, .SanctionPoints = 4})
+        Call New VendorServicesAgent().SaveMonitoringVisitEvent(visit.VisitDate, "Monitoring Visit", "11", visit)
+
+        Dim monitoring As New VendorMonitoringReportListItems, summary As New ViolationSummaryListItems
+        Call New Translator().fromXML(ServiceInstance.VendorServices.GetVendorMonitoringReportListItems(New Date(2026, 11, 1), New Date(2026, 11, 30)), monitoring)
+        Call New Translator().fromXML(ServiceInstance.VendorServices.GetViolationSummaryListItems(New Date(2026, 11, 1), New Date(2026, 11, 30)), summary)
+
+        Dim row = monitoring.Cast(Of VendorMonitoringReportListItem)().Single(Function(i) i.VendorId = "548")
+        Assert.Equal("Expired food on shelf", row.ViolationDescription)
+        Assert.Equal("Complaint", row.VisitReason)
+        Assert.Equal("Birch Foods", summary.Cast(Of ViolationSummaryListItem)().Single(Function(i) i.VendorId = "548").VendorName)
+    End Sub
+
+End Class
