@@ -283,6 +283,8 @@ Public Class frmFine
             Dim defaultCellStyle As New DataGridViewCellStyle
             With defaultCellStyle
                 .ForeColor = SystemColors.Highlight
+                ' Windows Forms paints a default cell style without a font in the grid's font (Mono paints none and stops).
+                .Font = dgvSummary.Font
             End With
             .DefaultCellStyle = defaultCellStyle
             dgvSummary.ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.None
@@ -466,7 +468,8 @@ Public Class frmFine
                 .DataPropertyName = PropertyName
                 .HeaderText = Header
                 .Name = PropertyName
-                .Width = Width
+                ' Windows Forms takes a width below the minimum as the minimum (Mono refuses it).
+                .Width = Math.Max(Width, .MinimumWidth)
                 .Visible = Visible
                 .SortMode = DataGridViewColumnSortMode.Automatic
                 'assign maxchar length only if input length <> 0
@@ -492,7 +495,8 @@ Public Class frmFine
                 .DataPropertyName = PropertyName
                 .HeaderText = Header
                 .Name = PropertyName
-                .Width = Width
+                ' Windows Forms takes a width below the minimum as the minimum (Mono refuses it).
+                .Width = Math.Max(Width, .MinimumWidth)
                 .Visible = Visible
                 .SortMode = DataGridViewColumnSortMode.Automatic
                 .ThreeState = False
