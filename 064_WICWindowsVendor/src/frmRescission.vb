@@ -265,7 +265,8 @@ Partial Public Class frmRescission
         .DataPropertyName = PropertyName
         .HeaderText = Header
         .Name = PropertyName
-        .Width = Width
+        ' Windows Forms takes a width below the minimum as the minimum (Mono refuses it).
+        .Width = Math.Max(Width, .MinimumWidth)
         .Visible = Visible
         .SortMode = DataGridViewColumnSortMode.Automatic
         If InputLen > 0 Then .MaxInputLength = InputLen
@@ -287,7 +288,8 @@ Partial Public Class frmRescission
         .DataPropertyName = PropertyName
         .HeaderText = Header
         .Name = PropertyName
-        .Width = Width
+        ' Windows Forms takes a width below the minimum as the minimum (Mono refuses it).
+        .Width = Math.Max(Width, .MinimumWidth)
         .Visible = Visible
         .SortMode = DataGridViewColumnSortMode.Automatic
         .ThreeState = False
