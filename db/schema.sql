@@ -8677,7 +8677,7 @@ CREATE TABLE HighRiskCriteriaVendorManualSet (
 -- by its event's id, with the high-risk criteria it was opened on and where it was referred (059 VendorManager
 -- .SaveVendorInvestigation / GetVendorInvestigation, dsVendorInvestigationRecords).
 CREATE TABLE VendorInvestigation (
-    VendorInvestigationID int NOT NULL,
+    VendorInvestigationID decimal(18,0) NOT NULL,
     VendorID varchar(6) NULL,
     DateInitiated datetime NULL,
     AnalysisStart datetime NULL,
@@ -8694,8 +8694,8 @@ CREATE TABLE VendorInvestigation (
 );
 
 CREATE TABLE VendorInvestigationDetails (
-    VendorInvestigationDetailsID int IDENTITY(1,1) NOT NULL,
-    VendorInvestigationID int NULL,
+    VendorInvestigationDetailsID decimal(18,0) NULL,
+    VendorInvestigationID decimal(18,0) NULL,
     WasAssignedBy varchar(1) NULL,
     HighRiskCriteriaID int NULL,
     OtherDescription varchar(200) NULL,
@@ -8707,8 +8707,8 @@ CREATE TABLE VendorInvestigationDetails (
 );
 
 CREATE TABLE VendorInvestigationReferrals (
-    VendorInvestigationReferralID int IDENTITY(1,1) NOT NULL,
-    VendorInvestigationID int NULL,
+    VendorInvestigationReferralID decimal(18,0) NULL,
+    VendorInvestigationID decimal(18,0) NULL,
     ReferredTo varchar(50) NULL,
     CreateUserID varchar(20) NULL,
     CreateDtTm datetime NULL,
@@ -8716,6 +8716,12 @@ CREATE TABLE VendorInvestigationReferrals (
     ModifyDtTm datetime NULL,
     PRIMARY KEY (VendorInvestigationReferralID)
 );
+-- The investigation's keys are numeric as dsVendorInvestigationRecords reads them (GetVendorInvestigation merges the rows
+-- into it); a detail's and a referral's key is the row's own number, as an identity, which the insert's SCOPE_IDENTITY reads.
+CREATE TRIGGER VendorInvestigationDetailsKey AFTER INSERT ON VendorInvestigationDetails WHEN NEW.VendorInvestigationDetailsID IS NULL
+BEGIN UPDATE VendorInvestigationDetails SET VendorInvestigationDetailsID = NEW.rowid WHERE rowid = NEW.rowid; END;
+CREATE TRIGGER VendorInvestigationReferralsKey AFTER INSERT ON VendorInvestigationReferrals WHEN NEW.VendorInvestigationReferralID IS NULL
+BEGIN UPDATE VendorInvestigationReferrals SET VendorInvestigationReferralID = NEW.rowid WHERE rowid = NEW.rowid; END;
 
 -- INTERVIEWEDREP: Mapping/InterviewedRepMapping.vb
 CREATE TABLE INTERVIEWEDREP (

@@ -44,6 +44,10 @@ Namespace Global.WicServicesStandIn
         ''' issuances, an EBTIssuanceReturnCode the agent reads as a number).</summary>
         Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo", "VendorServices.GetComplainceBuyFI", "ParticipantServices.GetMaximumPriorityCode", "ParticipantServices.GetEBTCardSignature", "ParticipantServices.CheckForDuplicateNutritionAssessmentContact", "ParticipantServices.GetNutritionAssessmentExists", "ParticipantServices.GetNutritionAssessmentHasRiskFactors", "ParticipantServices.ResolveEBTPending"}
 
+        ''' <summary>The operations whose callers read the DataSet's text as a DiffGram (the compliance investigation's
+        ''' windows, 064 frmHiRisk_InitiateComplianceInvestigation and frmCompleteComplianceBuy).</summary>
+        Public ReadOnly DiffGrams As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetVendorInvestigation"}
+
         ''' <summary>The operation the calling thread answers ("Service.Operation").</summary>
         <ThreadStatic> Public Current As String
 
@@ -66,7 +70,7 @@ Namespace Global.WicServicesStandIn
             End If
             If TypeOf value Is DataSet Then
                 Using text As New StringWriter()
-                    CType(value, DataSet).WriteXml(text, XmlWriteMode.WriteSchema)
+                    CType(value, DataSet).WriteXml(text, If(DiffGrams.Contains(If(Current, "")), XmlWriteMode.DiffGram, XmlWriteMode.WriteSchema))
                     xml = text.ToString()
                 End Using
             Else

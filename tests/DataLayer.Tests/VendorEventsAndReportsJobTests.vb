@@ -31,6 +31,20 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal(10, penalty.DisqDays)
     End Sub
 
+    ''' <summary>VF2 Compliance Investigation Completed (064 frmCompleteComplianceBuy): the vendor's investigation is read as the window reads it, with its referral.</summary>
+    <Fact>
+    Public Sub AComplianceInvestigationIsReadForItsCompletion()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VendorInvestigation (VendorInvestigationID, VendorID, DateInitiated, Description, InvestigationStatus) VALUES (5421, '542', '2026-12-01', 'High risk', 'Open')")
+        central.ExecuteNonQuery("INSERT INTO VendorInvestigationReferrals (VendorInvestigationID, ReferredTo) VALUES (5421, 'State police')")
+        Dim records As New dsVendorInvestigationRecords
+        records.ReadXml(New IO.StringReader(ServiceInstance.VendorServices.GetVendorInvestigation(5421)), XmlReadMode.DiffGram)
+
+        Assert.Equal("542", records.VendorInvestigation(0).VendorID)
+        Assert.Equal("State police", records.VendorInvestigationReferrals(0).ReferredTo)
+        Assert.True(records.VendorInvestigationReferrals(0).VendorInvestigationReferralID > 0)
+    End Sub
+
     ''' <summary>VF2 Event Log > Claims > Claim > OK (064 frmClaim): the claim is saved with its event.</summary>
     <Fact>
     Public Sub AClaimIsSaved()
