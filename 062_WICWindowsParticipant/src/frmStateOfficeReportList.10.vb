@@ -247,12 +247,18 @@ Partial Public Class frmStateOfficeReportList
 
                 ' A destination equal to MaxReportType (100) goes to the printer. A value
                 ' matching none of the branches produces no output.
+                Dim definition As WIC.Reporting.TTXReportDefinition
+                If IsEnrollment Then
+                    definition = New CaseloadAssignedCompEnrolledReportDefinition(ds, rptArr, "CaseAssignedComparisonEnroll.rpt")
+                Else
+                    definition = New CaseloadAssignedCompRptdReportDefinition(ds, rptArr, "CaseAssignedComparisonEnroll.rpt")
+                End If
                 If frmReportDialog.ReportDestination = MaxReportType Then
-                    ReportManager.SendReportToPrinter(New CaseloadAssignedCompEnrolledReportDefinition(ds, rptArr, "CaseAssignedComparisonEnroll.rpt"))
+                    ReportManager.SendReportToPrinter(definition)
                 ElseIf frmReportDialog.ReportDestination = OutputDestination.File Then
-                    ReportManager.SendReportToFile(New CaseloadAssignedCompEnrolledReportDefinition(ds, rptArr, "CaseAssignedComparisonEnroll.rpt"))
+                    ReportManager.SendReportToFile(definition)
                 ElseIf frmReportDialog.ReportDestination = OutputDestination.Viewer Then
-                    ReportManager.SendReportToViewer(New CaseloadAssignedCompEnrolledReportDefinition(ds, rptArr, "CaseAssignedComparisonEnroll.rpt"))
+                    ReportManager.SendReportToViewer(definition)
                 End If
             End If
 
