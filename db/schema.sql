@@ -2140,10 +2140,12 @@ CREATE TABLE V_FORMULA_USAGE_ITEMS (
 -- 062 frmStateOfficeReportList): the goals set with participants (GOALCONTACT) in the period ('[BeginRptDate]' up to
 -- '[EndRptDate]', which the caller fills with dates), by the member's agency and clinic (V_GOALSETTING; the caller puts
 -- "AND C.AgencyId = n" / "AND C.ServiceSiteId = n" for [Agency_Clause] / [ServiceSite_Clause], numbers, so C's ids are
--- numbers) or statewide (V_GOALSETTING_STATE), the goal (its WIC status's goal dictionary) and WIC status: the goals set,
+-- numbers) or statewide (V_GOALSETTING_STATE), the goal (its WIC status's goal dictionary) and WIC status (a number, as the
+-- list item holds it: 1 pregnant, 2 breastfeeding, 3 not breastfeeding, 4 infant, 5 child): the goals set,
 -- and how many and what percent have result 1 to 6 (dictionary GOALRESULT, the caller's GOALNAME1-6) or none (7).
 CREATE VIEW V_GOALSETTING AS
-SELECT 'SELECT a.AGENCYID, a.NAME AS AGENCYNAME, s.SERVICESITEID, s.SERVICESITENAME, C.GOALDESCRIPTION, C.WICSTATUS,
+SELECT 'SELECT a.AGENCYID, a.NAME AS AGENCYNAME, s.SERVICESITEID, s.SERVICESITENAME, C.GOALDESCRIPTION,
+ CASE C.WICSTATUS WHEN ''P'' THEN 1 WHEN ''B'' THEN 2 WHEN ''N'' THEN 3 WHEN ''I'' THEN 4 WHEN ''C'' THEN 5 ELSE 0 END AS WICSTATUS,
  COUNT(*) AS SETGOALCOUNT,
  SUM(CASE WHEN C.GOALRESULT = ''1'' THEN 1 ELSE 0 END) AS GOALRESULT1,
  SUM(CASE WHEN C.GOALRESULT = ''2'' THEN 1 ELSE 0 END) AS GOALRESULT2,
@@ -2170,7 +2172,8 @@ WHERE C.CONTACTDATE >= ''[BeginRptDate]'' AND C.CONTACTDATE < ''[EndRptDate]'' [
 GROUP BY a.AGENCYID, a.NAME, s.SERVICESITEID, s.SERVICESITENAME, C.GOALDESCRIPTION, C.WICSTATUS' AS SQLTEXT;
 
 CREATE VIEW V_GOALSETTING_STATE AS
-SELECT 'SELECT ''ST'' AS AGENCYID, ''Statewide'' AS AGENCYNAME, '''' AS SERVICESITEID, '''' AS SERVICESITENAME, C.GOALDESCRIPTION, C.WICSTATUS,
+SELECT 'SELECT ''ST'' AS AGENCYID, ''Statewide'' AS AGENCYNAME, '''' AS SERVICESITEID, '''' AS SERVICESITENAME, C.GOALDESCRIPTION,
+ CASE C.WICSTATUS WHEN ''P'' THEN 1 WHEN ''B'' THEN 2 WHEN ''N'' THEN 3 WHEN ''I'' THEN 4 WHEN ''C'' THEN 5 ELSE 0 END AS WICSTATUS,
  COUNT(*) AS SETGOALCOUNT,
  SUM(CASE WHEN C.GOALRESULT = ''1'' THEN 1 ELSE 0 END) AS GOALRESULT1,
  SUM(CASE WHEN C.GOALRESULT = ''2'' THEN 1 ELSE 0 END) AS GOALRESULT2,
