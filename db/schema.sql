@@ -5013,28 +5013,28 @@ LEFT JOIN FOODINSTRUMENTESIGN e ON e.FOODINSTRUMENTESIGNID = fi.FOODINSTRUMENTES
 
 -- V_FI_TYPE_REFERENCE_BY_QUANTITY, V_FI_TYPE_REFERENCE_BY_TYPE: the query texts of the FI Type Reference reports (050
 -- FoodInstrumentsManager.GetFITypeReferenceByType fills {ParticipationDate}, CCYYMM): each food instrument type issued
--- in the participation month, how many instruments of it, and a row for each distribution item and quantity it held,
--- the rows of a type together, by the most issued type first or by type.
+-- (its type given) in the participation month, how many instruments of it, and a row for each distribution item and
+-- quantity it held, the rows of a type together, by the most issued type first or by type.
 CREATE VIEW V_FI_TYPE_REFERENCE_BY_QUANTITY AS
 SELECT 'SELECT t.FoodInstrumentType, t.FoodInstrumentCount, d.DistributionItemId, d.Quantity
 FROM (SELECT f.FOODINSTRUMENTTYPE AS FoodInstrumentType, COUNT(*) AS FoodInstrumentCount
        FROM FOODINSTRUMENT f JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
-       WHERE CAST(s.PARTICIPATIONDATE AS varchar(6)) = ''{ParticipationDate}'' GROUP BY f.FOODINSTRUMENTTYPE) t
+       WHERE CAST(s.PARTICIPATIONDATE AS varchar(6)) = ''{ParticipationDate}'' AND f.FOODINSTRUMENTTYPE IS NOT NULL GROUP BY f.FOODINSTRUMENTTYPE) t
 LEFT JOIN (SELECT DISTINCT f.FOODINSTRUMENTTYPE, i.DISTRIBUTIONITEMID AS DistributionItemId, CAST(i.ITEMQUANTITY AS int) AS Quantity
        FROM FOODINSTRUMENT f JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
        JOIN FOODINSTRUMENTITEM i ON i.FOODINSTRUMENTID = f.FOODINSTRUMENTID
-       WHERE CAST(s.PARTICIPATIONDATE AS varchar(6)) = ''{ParticipationDate}'') d ON d.FOODINSTRUMENTTYPE = t.FoodInstrumentType
+       WHERE CAST(s.PARTICIPATIONDATE AS varchar(6)) = ''{ParticipationDate}'' AND f.FOODINSTRUMENTTYPE IS NOT NULL) d ON d.FOODINSTRUMENTTYPE = t.FoodInstrumentType
 ORDER BY t.FoodInstrumentCount DESC, t.FoodInstrumentType, d.DistributionItemId' AS SQLText;
 
 CREATE VIEW V_FI_TYPE_REFERENCE_BY_TYPE AS
 SELECT 'SELECT t.FoodInstrumentType, t.FoodInstrumentCount, d.DistributionItemId, d.Quantity
 FROM (SELECT f.FOODINSTRUMENTTYPE AS FoodInstrumentType, COUNT(*) AS FoodInstrumentCount
        FROM FOODINSTRUMENT f JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
-       WHERE CAST(s.PARTICIPATIONDATE AS varchar(6)) = ''{ParticipationDate}'' GROUP BY f.FOODINSTRUMENTTYPE) t
+       WHERE CAST(s.PARTICIPATIONDATE AS varchar(6)) = ''{ParticipationDate}'' AND f.FOODINSTRUMENTTYPE IS NOT NULL GROUP BY f.FOODINSTRUMENTTYPE) t
 LEFT JOIN (SELECT DISTINCT f.FOODINSTRUMENTTYPE, i.DISTRIBUTIONITEMID AS DistributionItemId, CAST(i.ITEMQUANTITY AS int) AS Quantity
        FROM FOODINSTRUMENT f JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
        JOIN FOODINSTRUMENTITEM i ON i.FOODINSTRUMENTID = f.FOODINSTRUMENTID
-       WHERE CAST(s.PARTICIPATIONDATE AS varchar(6)) = ''{ParticipationDate}'') d ON d.FOODINSTRUMENTTYPE = t.FoodInstrumentType
+       WHERE CAST(s.PARTICIPATIONDATE AS varchar(6)) = ''{ParticipationDate}'' AND f.FOODINSTRUMENTTYPE IS NOT NULL) d ON d.FOODINSTRUMENTTYPE = t.FoodInstrumentType
 ORDER BY t.FoodInstrumentType, d.DistributionItemId' AS SQLText;
 
 -- V_FOODCATEGORY: Mapping/FoodCategoryListItemMapping.vb (FoodInstrumentsManager.GetFoodCategoryListItems; 066
