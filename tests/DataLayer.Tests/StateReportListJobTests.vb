@@ -88,4 +88,14 @@ Public Class StateReportListJobTests
                      goals.Select(Function(g) g.GoalDescription & ":" & g.WicStatus & ":" & g.SetGoalCount & ":" & g.GoalResult1).OrderByDescending(Function(s) s))
     End Sub
 
+    <Fact>
+    Public Sub StatewideEducationCountsTheCertificationsEndedInTheHalfYearByEducationContacts()
+        AddInfantAndChild(341)
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTENDDATE, AGENCYID, SERVICESITEID, CERTWICSTATUS) VALUES (341, '20000341', '2026-04-10', '2026-09-15', '010', '011', 'I'), (342, '20000342', '2026-04-10', '2026-08-31', '010', '011', 'C')")
+        Exec("INSERT INTO EDUCATIONCONTACT (STATEWICID, CONTACTDATE, CONTACTMETHOD, CONTACTTYPE) VALUES ('20000341', '2026-05-01', '1', '1'), ('20000341', '2026-08-01', '1', '1'), ('20000342', '2026-05-01', '1', '1')")
+
+        Dim items = New WIC.CaseloadMgmt.CaseLoadManager().GetStatewideEducationContacts("010", 9, 2026).Cast(Of WIC.CaseloadMgmt.StatewideEducationContactsListItem)()
+        Assert.Equal({"C:N:1", "I:C:1"}, items.Select(Function(i) i.WicStatus & ":" & i.Flag & ":" & i.ParticipantCount).OrderBy(Function(s) s))
+    End Sub
+
 End Class
