@@ -98,4 +98,17 @@ Public Class StateReportListJobTests
         Assert.Equal({"C:N:1", "I:C:1"}, items.Select(Function(i) i.WicStatus & ":" & i.Flag & ":" & i.ParticipantCount).OrderBy(Function(s) s))
     End Sub
 
+    <Fact>
+    Public Sub MidCertificationAssessmentsListThoseDueCompletedOrMissedInTheRange()
+        AddInfantAndChild(351)
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, AGENCYID, SERVICESITEID, CERTWICSTATUS) VALUES (351, '20000351', '2026-06-10', '2026-06-10', '2027-05-31', '010', '011', 'I'), (352, '20000352', '2026-06-10', '2026-06-10', '2027-05-31', '010', '011', 'C')")
+        Exec("INSERT INTO MIDCERTIFICATION (MidCertificationID, CertificationID, DueDate, CompletedDate) VALUES (351, 351, '{0:yyyy-MM-dd}', NULL), (352, 352, '{1:yyyy-MM-dd}', '{1:yyyy-MM-dd}')", Today.AddDays(3), Today.AddDays(-2))
+        Dim manager As New WIC.Participant.ParticipantManager()
+
+        Dim all = manager.GetMidCertAssessmentReportData(Today.AddDays(-10), Today.AddDays(10), Nothing, "010", "010,011", "I,C", 0).Tables(0)
+        Assert.Equal({"20000351", "20000352"}, all.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("StateWicId"))).OrderBy(Function(s) s))
+        Dim completed = manager.GetMidCertAssessmentReportData(Today.AddDays(-10), Today.AddDays(10), Nothing, Nothing, Nothing, Nothing, 2).Tables(0)
+        Assert.Equal({"20000352"}, completed.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("StateWicId"))))
+    End Sub
+
 End Class
