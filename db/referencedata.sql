@@ -2164,17 +2164,20 @@ INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, Tab
 INSERT OR IGNORE INTO INVENTORYLOCATION (INVENTORYLOCATIONID, LOCATIONID, NAME, LOCATIONISCLINIC) VALUES (1, 1, 'State Office Store Room', 'N');
 -- D1 the food package (grocery) lists the counter finds by household, list id, WIC id or name (001 frmGroceryListSearch,
 -- 048 GroceryListManager.Search): two households' lists of the month from the database's making.
-INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE, AUTHORIZEDREPNAME) SELECT 'H0000101', 'W0000101', 'Rivera', 'Ana', 'M', '50000001', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'Luis Rivera';
-INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE) SELECT 'H0000102', 'W0000102', 'Moss', 'Lee', NULL, '50000002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day');
+INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE, AUTHORIZEDREPNAME) SELECT '00000101', '00000101', 'Rivera', 'Ana', 'M', '50000001', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'Luis Rivera';
+INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE) SELECT '00000102', '00000102', 'Moss', 'Lee', NULL, '50000002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day');
 -- D3 the participants of those lists, of the Central Clinic (the food distribution reports give their redemptions by
 -- agency and clinic), two pregnant women registered by clinic1 (P2: the folder shows the WIC category, which it looks up
 -- by WICSTATUS, and the demographics page asks for her staff member, race, identity and residency proofs).
-INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER, WICSTATUS, USERID, APPLICATIONDATE, RACEETHNICITY, IDENTIFICATIONPROOF, RESIDENCYPROOF, TERMINATED, HIGHRISK, ISSUANCEFREQUENCY) VALUES ('W0000101', 'H0000101', '010', '011', 'Rivera', 'Ana', 'M', '1994-03-08', 'F', 'P', 'clinic1', '2024-01-01', '1', '1', '1', 'N', 'N', '1'), ('W0000102', 'H0000102', '010', '011', 'Moss', 'Lee', NULL, '1998-09-21', 'F', 'P', 'clinic1', '2024-01-01', '1', '1', '1', 'N', 'N', '1');
+INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER, WICSTATUS, USERID, APPLICATIONDATE, RACEETHNICITY, IDENTIFICATIONPROOF, RESIDENCYPROOF, TERMINATED, HIGHRISK, ISSUANCEFREQUENCY) VALUES ('00000101', '00000101', '010', '011', 'Rivera', 'Ana', 'M', '1994-03-08', 'F', 'P', 'clinic1', '2024-01-01', '1', '1', '1', 'N', 'N', '1'), ('00000102', '00000102', '010', '011', 'Moss', 'Lee', NULL, '1998-09-21', 'F', 'P', 'clinic1', '2024-01-01', '1', '1', '1', 'N', 'N', '1');
 -- Their households (a participant's save reads the member's household: Y6 resolving a potential duplicate ends one; P2
 -- the demographics page asks for the household's language and how it heard about WIC).
 INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, STATECD, ZIPCODE, COUNTYCD, LEGALMUNICIPALITYID, LOCALMUNICIPALITYID, MAILADDRESS, MAILCITY, MAILSTATE, MAILZIP, HOMELESS, MIGRANT, AUTHREPLASTNAME, AUTHREPFIRSTNAME, HOWHEARDABOUTWIC, HOUSEHOLDSIZE, LANGUAGE1, LANGUAGE1READ, LANGUAGE1SPOKEN, LANGUAGEPREFERENCE, INTERPRETERNEEDED) VALUES
-    ('H0000101', '4 Oak Road', 'ZZ', '990010000', '001', '0001', '0001', '4 Oak Road', 'Capital City', 'ZZ', '990010000', 'N', 'N', 'Rivera', 'Luis', '1', 2, 'E', 'Y', 'Y', 'E', 'N'),
-    ('H0000102', '9 Pine Lane', 'ZZ', '990020000', '001', '0001', '0001', '9 Pine Lane', 'Capital City', 'ZZ', '990020000', 'N', 'N', 'Moss', 'Lee', '1', 1, 'E', 'Y', 'Y', 'E', 'N');
+    ('00000101', '4 Oak Road', 'ZZ', '990010000', '001', '0001', '0001', '4 Oak Road', 'Capital City', 'ZZ', '990010000', 'N', 'N', 'Rivera', 'Luis', '1', 2, 'E', 'Y', 'Y', 'E', 'N'),
+    ('00000102', '9 Pine Lane', 'ZZ', '990020000', '001', '0001', '0001', '9 Pine Lane', 'Capital City', 'ZZ', '990020000', 'N', 'N', 'Moss', 'Lee', '1', 1, 'E', 'Y', 'Y', 'E', 'N');
+-- Their ids are of the form GetNextWicId and GetNextHouseholdId hand out (eight digits: the certification's income step
+-- reads a WIC id as a number); the members and households registered next take the numbers after them.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('MEMBER', 102), ('HOUSEHOLD', 102);
 -- D1 the food instruments of those lists, issued by serial number, and their items (001 frmRedemption redeems them at
 -- the counter: milk and cereal by the package, fruits and vegetables in cents of cash value), and the UPCs and PLUs the
 -- counter takes for them (EbtAuthorizedUpc: a UPC's item, price and package; PLU 4011 is weighed and priced from the
@@ -2208,14 +2211,14 @@ INSERT INTO INVENTORYITEM (INVENTORYITEMID, INVENTORYID, SERIALNBR, INVENTORYLOC
 INSERT INTO INVENTORYCONSIGNED (INVENTORYID, INVENTORYLOCATIONID, QUANTITY) VALUES (901, 2, 2);
 INSERT INTO INVENTORYCONSIGNED (INVENTORYID, INVENTORYLOCATIONID, QUANTITY) VALUES (902, 2, 10);
 
--- Fm5, Fm3 the infant formula checks of the month from the database's making, issued to Ana Rivera (W0000101) at the
+-- Fm5, Fm3 the infant formula checks of the month from the database's making, issued to Ana Rivera (00000101) at the
 -- Central Clinic and not yet paid: three paper checks (delivery system C, program 0) of the formula check type 10002,
 -- nine 12 oz cans (203) each. The bank's paid file (041 ProcessBankingFile) pays them by serial number at a vendor's stamp
 -- (VENDORSTAMP: Main Street Market's, whose peer group the payment takes); the rebate invoice (049
 -- SupplierRebateInvoiceData) bills the month's paid cans of the supplier's agreement: paid amount over the peer group's
 -- price of a can (PEERGROUPFOODITEMHISTORY), at most the cans on the check, times the rebate per can.
 INSERT INTO VENDORSTAMP (STAMPNUMBER, VENDORID, ISSUEDDATE, CREATEUSERID, CREATEDTTM) VALUES ('001002', '102', '2024-01-01', 'setup', '2024-01-01');
-INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE, PARTICIPATIONDATE, FIRSTUSEDATE, LASTUSEDATE, COMPLIANCEBUY, CREATEUSERID, CREATEDTTM) SELECT 70011, 'W0000101', '010', '011', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y%m', 'now'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'N', 'setup', '2024-01-01';
+INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE, PARTICIPATIONDATE, FIRSTUSEDATE, LASTUSEDATE, COMPLIANCEBUY, CREATEUSERID, CREATEDTTM) SELECT 70011, '00000101', '010', '011', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y%m', 'now'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'N', 'setup', '2024-01-01';
 INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, DELIVERYSYSTEMTYPE, SERIALNO, FOODINSTRUMENTTYPE, EXPIRATIONDATE, PRESENTMENTAMT, CREATEUSERID, CREATEDTTM) SELECT 70011 + n, 70011, '0', 'C', '6000001' || (n + 1), '10002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 0, 'setup', '2024-01-01' FROM (SELECT 0 AS n UNION ALL SELECT 1 UNION ALL SELECT 2);
 INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY) VALUES (70011, 203, 9), (70012, 203, 9), (70013, 203, 9);
 INSERT INTO PEERGROUPFOODITEMHISTORY (PEERGROUP, DISTRIBUTIONITEMID, CHANGEDTTIME, AVERAGEPRICE, OVERRIDEPRICE) VALUES ('1', 203, '20240101 00:00:00', 16, 0), ('2', 203, '20240101 00:00:00', 15, 0);
@@ -2257,10 +2260,10 @@ INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('FOODINSTRUMENTREDEEMED
 -- file): formula and milk to Ana Rivera and Lee Moss, 3, 10, 24 and 45 days before the database's making.
 INSERT INTO ServiceSiteRedemptionLog (Id, StateWicId, DistributionItemId, FoodItemId, FoodItemCategory, FoodItemSubcategory, Description, Quantity, ClaimAmount, PaidAmount, TransactionTypeId, Note, AgencyId, ServiceSiteId, IssuanceNumber, CreateUserId, CreateDtTm)
 SELECT id, wic, item, food, cat, '000', descr, qty, amount, amount, 6, 'Service Site Redemption', '010', '012', issuance, 'BATCHUSER', strftime('%Y-%m-%d %H:%M:%S.000', 'now', 'start of day', '-' || days || ' days', '+10 hours')
-FROM (SELECT 1 AS id, 'W0000101' AS wic, 203 AS item, 103 AS food, '03' AS cat, 'Infant formula, 12 oz can' AS descr, 4 AS qty, 63.96 AS amount, 4101 AS issuance, 3 AS days
-    UNION ALL SELECT 2, 'W0000102', 201, 101, '01', 'Milk, 1 gallon', 2, 6.98, 4102, 10
-    UNION ALL SELECT 3, 'W0000101', 203, 103, '03', 'Infant formula, 12 oz can', 3, 47.97, 4103, 24
-    UNION ALL SELECT 4, 'W0000101', 201, 101, '01', 'Milk, 1 gallon', 1, 3.49, 4103, 45);
+FROM (SELECT 1 AS id, '00000101' AS wic, 203 AS item, 103 AS food, '03' AS cat, 'Infant formula, 12 oz can' AS descr, 4 AS qty, 63.96 AS amount, 4101 AS issuance, 3 AS days
+    UNION ALL SELECT 2, '00000102', 201, 101, '01', 'Milk, 1 gallon', 2, 6.98, 4102, 10
+    UNION ALL SELECT 3, '00000101', 203, 103, '03', 'Infant formula, 12 oz can', 3, 47.97, 4103, 24
+    UNION ALL SELECT 4, '00000101', 201, 101, '01', 'Milk, 1 gallon', 1, 3.49, 4103, 45);
 
 -- F13 the participant's scanned documents (011 frmScannedDocumentInformation offers the document type "8", a receipt
 -- confirmation, for a scanned page; frmScannedDocuments shows a document's type by its description).

@@ -111,7 +111,7 @@ Public Class FinancialReportJobTests
     Public Sub FoodObligationsCountTheMonthsIssuedAndRedeemedInstruments()
         Dim month As New Date(Today.Year, Today.Month, 1)
         Dim db = mServices.NewCentralHelper()
-        db.ExecuteNonQuery(String.Format("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE) VALUES (70791, 'W0000101', '010', '011', 'C', '{0:yyyy-MM-dd}', '{0:yyyyMM}')", month))
+        db.ExecuteNonQuery(String.Format("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE) VALUES (70791, '00000101', '010', '011', 'C', '{0:yyyy-MM-dd}', '{0:yyyyMM}')", month))
         db.ExecuteNonQuery(String.Format("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, FOODINSTRUMENTTYPE, OBLIGATIONAMT, PAIDAMT, PAIDDATE) VALUES (70791, 70791, '0', '10079', 30, 28, '{0:yyyy-MM-dd}')", month.AddDays(3)))
         db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, FOODINSTRUMENTTYPE, OBLIGATIONAMT) VALUES (70792, 70791, '0', '10079', 25)")
         Dim data As New WIC.Reporting.ReportData()
@@ -129,7 +129,7 @@ Public Class FinancialReportJobTests
     <Fact>
     Public Sub TheObligationValueCountsTheMonthsOutstandingInstrument()
         Dim db = mServices.NewCentralHelper()
-        db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE) VALUES (70801, 'W0000101', '010', '011', 'C', '2030-11-01', '203011')")
+        db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE) VALUES (70801, '00000101', '010', '011', 'C', '2030-11-01', '203011')")
         db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, FOODINSTRUMENTTYPE, OBLIGATIONAMT, EXPIRATIONDATE) VALUES (70801, 70801, '0', '10079', 25, '2099-12-31')")
         Dim data As New WIC.Reporting.ReportData()
         Dim xml As String = ServiceInstance.FinancialServices().GetObligationValueForOutstandingFIsIssued(WIC.Common.InvokedFromTypeEnum.UserInterface, "2031", WIC.Common.StateOfficeReportEnum.State, "", "", "State WIC Office")

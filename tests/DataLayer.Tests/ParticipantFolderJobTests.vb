@@ -153,10 +153,10 @@ Public Class ParticipantFolderJobTests
     ''' <summary>F1 nutrition assessment: Add Contact (062 ctlInterviewAgencyTab) first asks whether she has a contact that day.</summary>
     <Fact>
     Public Sub ASecondNutritionAssessmentContactOnTheSameDayIsADuplicate()
-        Exec("INSERT INTO NutritionAssessmentContact (NutritionAssessmentContactID, StateWICID, ContactDate, RFAssigned) VALUES (901, 'W0000102', '" & Today.ToString("yyyy-MM-dd") & "', 'N')")
+        Exec("INSERT INTO NutritionAssessmentContact (NutritionAssessmentContactID, StateWICID, ContactDate, RFAssigned) VALUES (901, '00000102', '" & Today.ToString("yyyy-MM-dd") & "', 'N')")
 
-        Assert.True(Instance.ParticipantServicesAgent().CheckForDuplicateNutritionAssessmentContact("W0000102", Today, 0))
-        Assert.False(Instance.ParticipantServicesAgent().CheckForDuplicateNutritionAssessmentContact("W0000102", Today, 901))
+        Assert.True(Instance.ParticipantServicesAgent().CheckForDuplicateNutritionAssessmentContact("00000102", Today, 0))
+        Assert.False(Instance.ParticipantServicesAgent().CheckForDuplicateNutritionAssessmentContact("00000102", Today, 901))
     End Sub
 
     ''' <summary>F1 Nutrition Assessment tab (062 frmInterviewAgencyContact Finish, ctlInterviewAgencyTab): a contact saved with
@@ -168,22 +168,22 @@ Public Class ParticipantFolderJobTests
         Exec("INSERT INTO InterviewQuestion (InterviewID, InterviewQuestionID, InterviewTextID, SortValue) VALUES (91, 9101, 9101, 1)")
         Exec("INSERT INTO InterviewAnswer (InterviewID, InterviewQuestionID, InterviewAnswerID, InterviewTextID) VALUES (91, 9101, 9102, 9102)")
         Dim package As New NutritionAssessmentContactPackage With {.ContactItems = New NutritionAssessmentContactItems, .RiskFactors = New NutritionAssessmentContactItemRiskFactors, .Comments = New InterviewComments, .ShortAnswers = New InterviewShortAnswers}
-        package.Contact = New NutritionAssessmentContact With {.NutritionAssessmentContactID = package.GetNextValue(GetType(NutritionAssessmentContact).Name), .StateWICID = "W0000101", .ContactDate = Today, .CertStartDate = Today, .RFAssigned = "N"}
+        package.Contact = New NutritionAssessmentContact With {.NutritionAssessmentContactID = package.GetNextValue(GetType(NutritionAssessmentContact).Name), .StateWICID = "00000101", .ContactDate = Today, .CertStartDate = Today, .RFAssigned = "N"}
         package.ContactItems.Add(New NutritionAssessmentContactItem With {.NutritionAssessmentContactItemID = package.GetNextValue(GetType(NutritionAssessmentContactItem).Name), .NutritionAssessmentContactID = package.Contact.NutritionAssessmentContactID, .InterviewID = 91, .InterviewQuestionID = 9101, .InterviewAnswerID = 9102})
 
         Instance.ParticipantServicesAgent().SaveNutritionAssessmentContact(package, "clinic1")
 
-        Assert.Equal(1, Instance.ParticipantServicesAgent().GetNutritionAssessmentContacts("W0000101", Nothing, Today).Contacts.Count)
-        Dim summary As DataTable = Instance.ParticipantServicesAgent().GetNutritionAssessmentQuickView("W0000101", Nothing, Today).Tables(0)
+        Assert.Equal(1, Instance.ParticipantServicesAgent().GetNutritionAssessmentContacts("00000101", Nothing, Today).Contacts.Count)
+        Dim summary As DataTable = Instance.ParticipantServicesAgent().GetNutritionAssessmentQuickView("00000101", Nothing, Today).Tables(0)
         Assert.Equal({"Q: Do you eat fruit every day?", "A: Yes"}, summary.Rows.Cast(Of DataRow)().Select(Function(r) r("DisplayType") & ": " & r("Description")))
     End Sub
 
     ''' <summary>F1 Print Participant Summary (011 frmPrintSummary): the period's nutrition education topics are printed.</summary>
     <Fact>
     Public Sub TheSummaryHoldsTheNutritionEducationTopicsOfThePeriod()
-        Exec("INSERT INTO EDUCATIONCONTACTITEM (STATEWICID, CONTACTDATE, CONTACTMETHOD, CONTACTTYPE, TOPICCD) VALUES ('W0000102', '2026-12-10', '1', '1', 1)")
+        Exec("INSERT INTO EDUCATIONCONTACTITEM (STATEWICID, CONTACTDATE, CONTACTMETHOD, CONTACTTYPE, TOPICCD) VALUES ('00000102', '2026-12-10', '1', '1', 1)")
 
-        Dim summary = Instance.ParticipantServicesAgent().GetParticipantSummaryInfo(#12/1/2026#, #12/31/2026#, "W0000102", Date.MinValue)
+        Dim summary = Instance.ParticipantServicesAgent().GetParticipantSummaryInfo(#12/1/2026#, #12/31/2026#, "00000102", Date.MinValue)
 
         Assert.Equal({"Healthy eating"}, summary.PrtGeTopicListItems.Cast(Of PrtGeTopicListItem)().Select(Function(t) t.Description))
     End Sub
@@ -192,7 +192,7 @@ Public Class ParticipantFolderJobTests
     ''' and their WIC category, which the folder's load shows in the participant list.</summary>
     <Fact>
     Public Sub TheShippedParticipantsOpenWithTheirData()
-        Dim participants = {"W0000101", "W0000102"}.Select(Function(id) Instance.ParticipantServicesAgent().GetParticipantWithAlerts(id))
+        Dim participants = {"00000101", "00000102"}.Select(Function(id) Instance.ParticipantServicesAgent().GetParticipantWithAlerts(id))
 
         Assert.Equal({"Ana Rivera 4 Oak Road Pregnant", "Lee Moss 9 Pine Lane Pregnant"}, participants.Select(Function(p) p.Member.FirstName & " " & p.Member.LastName & " " & p.Household.Address & " " & ParticipantUtils.GetWicStatusDescription(p.Member.WicStatusCode)))
     End Sub

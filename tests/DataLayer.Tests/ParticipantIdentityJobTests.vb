@@ -70,7 +70,7 @@ Public Class PotentialDuplicateParticipantsJobTests
         Assert.Equal(0, otherAgency.Tables(0).Rows.Count)
 
         ' Resolving a pair ends the one labelled a duplicate (frmComparePotentialDuplicateParticipants): a shipped one too.
-        Dim ended = agent.GetParticipant("W0000101")
+        Dim ended = agent.GetParticipant("00000101")
         ended.Member.AgencyId = "88"
         ended.CompactData()
         ended.Member.VerifyEnabled = False
