@@ -1049,6 +1049,13 @@ INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID
 INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active, CREATEUSERID, CREATEDTTM) VALUES ('C', '1', '1', '4', 'N', 4, 0, 4, 4, 4, 2, 1, 1, 'F', 'Y', 'setup', '2024-01-01');
 INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active, CREATEUSERID, CREATEDTTM) VALUES ('C', '1', '2', '4', 'N', 36, 0, 36, 36, 36, 36, 12, 12, 'F', 'Y', 'setup', '2024-01-01');
 INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active, CREATEUSERID, CREATEDTTM) VALUES ('I', '1', 'A', '4', 'N', 9, 0, 9, 9, 9, 9, 1, 1, 'F', 'Y', 'setup', '2024-01-01');
+-- An infant's formula (cans) in each of her age categories (under 1 month, 1-3, 4-5, 6-11 months) by amount of
+-- breastfeeding: partially breastfed 1, 4, 5, 4; not breastfed, or more formula than the partial maximum, 9, 9, 10, 7; a
+-- fully breastfed infant has none.
+INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active, CREATEUSERID, CREATEDTTM)
+SELECT 'I', v.cat, 'A', v.bf, 'N', v.qty, 0, v.qty, v.qty, v.qty, v.qty, 1, 1, 'F', 'Y', 'setup', '2024-01-01'
+FROM (SELECT '1' AS cat, '2' AS bf, 1 AS qty UNION ALL SELECT '1', '5', 9 UNION ALL SELECT '2', '2', 4 UNION ALL SELECT '2', '4', 9 UNION ALL SELECT '2', '5', 9
+    UNION ALL SELECT '4', '2', 5 UNION ALL SELECT '4', '4', 10 UNION ALL SELECT '4', '5', 10 UNION ALL SELECT '6', '2', 4 UNION ALL SELECT '6', '4', 7 UNION ALL SELECT '6', '5', 7) v;
 -- REFERENCEDICTIONARY FoodItemDistribution: how a food's packages are spread over the months of a prescription (the
 -- limits' Distribution, 009 FoodItemDistributor by the codes of 046 Enums.FoodItemDistribution).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('FoodItemDistribution', 'F', 'Remainder in the first month', 1, 'Y', 'Y', 'N');
@@ -1981,14 +1988,15 @@ INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UseTwoM
 -- F2 risk factors (062 frmCertificationRiskFactors and ctlRiskFactors read RISKFACTORREFERENCE by WIC category, age
 -- category, the amount of breastfeeding of the woman's or infant's infants ('4' = none, also when there are none) and
 -- dates; 055 ParticipantUtils.GetAgeCategory reads AGECATEGORY): one age category per WIC category (infants in months,
--- others in years; an infant takes the first that fits, '1'; the infants' food package names (050 FoodPackageName) are
--- keyed on the infant categories from 0, 1 and 4 months, so those two follow it), and for each category a few
+-- others in years; an infant's by month of age, as the issuance's windows read them, 009 AdjustTimeframeToFitInfantsAgeCat
+-- by the minimum age 0, 1, 4 and 6, and 050 FoodPackageName by the categories from 0, 1 and 4 months), and for each category a few
 -- nutrition risks a CPA assigns, with its priority (P, B and I priority 1 medical risks, C 3, N 6; dietary risk 401
 -- P/B/I 4, C 5, N 6; the default food package priority the same);
 -- failure to thrive (134) marks the certification high risk.
-INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'I', 'Infant', 'M', 0, 11, 1, 'Y');
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'I', 'Infant under 1 month', 'M', 0, 0, 1, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('2', 'I', 'Infant 1-3 months', 'M', 1, 3, 2, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('4', 'I', 'Infant 4-5 months', 'M', 4, 5, 3, 'Y');
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('6', 'I', 'Infant 6-11 months', 'M', 6, 11, 4, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'C', 'Child', 'Y', 1, 4, 1, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'P', 'Pregnant woman', 'Y', 10, 55, 1, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'B', 'Breastfeeding woman', 'Y', 10, 55, 1, 'Y');
@@ -2034,6 +2042,10 @@ INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTB
 -- Each risk factor's default food package (F2 Food Prescription: 009 DefaultPrescripton takes the package of the
 -- certification's risk factor of the highest default package priority) is the package of its WIC category and age.
 UPDATE RISKFACTORREFERENCE SET FOODPACKAGEID = (SELECT f.FOODPACKAGEID FROM FOODPACKAGE f WHERE f.WICSTATUS = RISKFACTORREFERENCE.WICSTATUS AND f.AGECATEGORYID = RISKFACTORREFERENCE.AGECATEGORYID);
+-- The infant's risk factors, with the infant's package, in each of her age categories from 1, 4 and 6 months as under 1 month.
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, FOODPACKAGEID, EFFECTIVEDATE, EXPIRATIONDATE)
+SELECT r.RISKFACTORID, r.WICSTATUS, a.AGECATEGORYID, r.AMOUNTBREASTFEEDING, r.AmountBreastfeeding2, r.PRIORITY, r.DFPPRIORITY, r.HIGHRISK, r.DESCRIPTION, r.ASSIGNMENTMETHOD, r.FOODPACKAGEID, r.EFFECTIVEDATE, r.EXPIRATIONDATE
+FROM RISKFACTORREFERENCE r JOIN AGECATEGORY a ON a.WICSTATUS = 'I' AND a.AGECATEGORYID <> '1' WHERE r.WICSTATUS = 'I' AND r.AGECATEGORYID = '1';
 
 -- The languages (dictionary LANGUAGE): the clinic's default language (SERVICESITE.DEFAULTLANGUAGE '3' above: English as the notices read it), a
 -- household's preferred language and a group class's language read their descriptions here; the day's schedule

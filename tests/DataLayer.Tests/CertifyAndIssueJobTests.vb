@@ -255,7 +255,6 @@ Public Class IssueBenefitsJobTests
         For Each c In {"3, '20000003', 'B'", "4, '20000004', 'I'"}
             Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTWICSTATUS, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, AGENCYID, SERVICESITEID, PHYSICALLYPRESENT, HIGHRISK, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES ({0}, '{1:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '{2:yyyy-MM-dd}', '1', '010', '011', 'Y', 'N', 'setup', '{1:yyyy-MM-dd}', 'N')", c, firstOfMonth, firstOfMonth.AddMonths(6).AddDays(-1))
         Next
-        Exec("INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active) VALUES ('I', '1', 'A', '2', 'N', 4, 0, 4, 4, 4, 4, 1, 1, 'F', 'Y')")
         Exec("INSERT INTO FOODPRESCRIPTION (STATEWICID, PRESCRIPTIONDATE, WICSTATUS, FOODPRESCRIPTIONTYPEID, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ('20000004', '{0:yyyy-MM-dd}', 'I', 1, 'N', 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
         Exec("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('20000004', '{0:yyyy-MM-dd}', 103, 4, 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
         Dim agent = Instance.ParticipantServicesAgent()
