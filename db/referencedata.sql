@@ -1053,6 +1053,13 @@ INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID
 -- gallons of their food package, up to 6 (MaxRX over MaxQty: 009 frmFoodPrescriptionEditItem asks for one and lists
 -- its reasons, frmFoodPrescriptionItemSpecRX offers the SPECIALRXREASON reasons, the category check allows it).
 UPDATE BaseFoodCategoryLimits SET MaxRX = 6 WHERE BASEFOODCATEGORYID = '1' AND WICSTATUS IN ('P', 'B', 'N');
+-- An infant's formula (cans) in each of her age categories (under 1 month, 1-3, 4-5, 6-11 months) by amount of
+-- breastfeeding: partially breastfed 1, 4, 5, 4; not breastfed, or more formula than the partial maximum, 9, 9, 10, 7; a
+-- fully breastfed infant has none.
+INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active, CREATEUSERID, CREATEDTTM)
+SELECT 'I', v.cat, 'A', v.bf, 'N', v.qty, 0, v.qty, v.qty, v.qty, v.qty, 1, 1, 'F', 'Y', 'setup', '2024-01-01'
+FROM (SELECT '1' AS cat, '2' AS bf, 1 AS qty UNION ALL SELECT '1', '5', 9 UNION ALL SELECT '2', '2', 4 UNION ALL SELECT '2', '4', 9 UNION ALL SELECT '2', '5', 9
+    UNION ALL SELECT '4', '2', 5 UNION ALL SELECT '4', '4', 10 UNION ALL SELECT '4', '5', 10 UNION ALL SELECT '6', '2', 4 UNION ALL SELECT '6', '4', 7 UNION ALL SELECT '6', '5', 7) v;
 -- REFERENCEDICTIONARY FoodItemDistribution: how a food's packages are spread over the months of a prescription (the
 -- limits' Distribution, 009 FoodItemDistributor by the codes of 046 Enums.FoodItemDistribution).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('FoodItemDistribution', 'F', 'Remainder in the first month', 1, 'Y', 'Y', 'N');
@@ -1989,14 +1996,15 @@ INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('UseTwoM
 -- F2 risk factors (062 frmCertificationRiskFactors and ctlRiskFactors read RISKFACTORREFERENCE by WIC category, age
 -- category, the amount of breastfeeding of the woman's or infant's infants ('4' = none, also when there are none) and
 -- dates; 055 ParticipantUtils.GetAgeCategory reads AGECATEGORY): one age category per WIC category (infants in months,
--- others in years; an infant takes the first that fits, '1'; the infants' food package names (050 FoodPackageName) are
--- keyed on the infant categories from 0, 1 and 4 months, so those two follow it), and for each category a few
+-- others in years; an infant's by month of age, as the issuance's windows read them, 009 AdjustTimeframeToFitInfantsAgeCat
+-- by the minimum age 0, 1, 4 and 6, and 050 FoodPackageName by the categories from 0, 1 and 4 months), and for each category a few
 -- nutrition risks a CPA assigns, with its priority (P, B and I priority 1 medical risks, C 3, N 6; dietary risk 401
 -- P/B/I 4, C 5, N 6; the default food package priority the same);
 -- failure to thrive (134) marks the certification high risk.
-INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'I', 'Infant', 'M', 0, 11, 1, 'Y');
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'I', 'Infant under 1 month', 'M', 0, 0, 1, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('2', 'I', 'Infant 1-3 months', 'M', 1, 3, 2, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('4', 'I', 'Infant 4-5 months', 'M', 4, 5, 3, 'Y');
+INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('6', 'I', 'Infant 6-11 months', 'M', 6, 11, 4, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'C', 'Child', 'Y', 1, 4, 1, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'P', 'Pregnant woman', 'Y', 10, 55, 1, 'Y');
 INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('1', 'B', 'Breastfeeding woman', 'Y', 10, 55, 1, 'Y');
@@ -2042,6 +2050,10 @@ INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTB
 -- Each risk factor's default food package (F2 Food Prescription: 009 DefaultPrescripton takes the package of the
 -- certification's risk factor of the highest default package priority) is the package of its WIC category and age.
 UPDATE RISKFACTORREFERENCE SET FOODPACKAGEID = (SELECT f.FOODPACKAGEID FROM FOODPACKAGE f WHERE f.WICSTATUS = RISKFACTORREFERENCE.WICSTATUS AND f.AGECATEGORYID = RISKFACTORREFERENCE.AGECATEGORYID);
+-- The infant's risk factors, with the infant's package, in each of her age categories from 1, 4 and 6 months as under 1 month.
+INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTBREASTFEEDING, AmountBreastfeeding2, PRIORITY, DFPPRIORITY, HIGHRISK, DESCRIPTION, ASSIGNMENTMETHOD, FOODPACKAGEID, EFFECTIVEDATE, EXPIRATIONDATE)
+SELECT r.RISKFACTORID, r.WICSTATUS, a.AGECATEGORYID, r.AMOUNTBREASTFEEDING, r.AmountBreastfeeding2, r.PRIORITY, r.DFPPRIORITY, r.HIGHRISK, r.DESCRIPTION, r.ASSIGNMENTMETHOD, r.FOODPACKAGEID, r.EFFECTIVEDATE, r.EXPIRATIONDATE
+FROM RISKFACTORREFERENCE r JOIN AGECATEGORY a ON a.WICSTATUS = 'I' AND a.AGECATEGORYID <> '1' WHERE r.WICSTATUS = 'I' AND r.AGECATEGORYID = '1';
 
 -- The languages (dictionary LANGUAGE): the clinic's default language (SERVICESITE.DEFAULTLANGUAGE '3' above: English as the notices read it), a
 -- household's preferred language and a group class's language read their descriptions here; the day's schedule
@@ -2172,17 +2184,20 @@ INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, Tab
 INSERT OR IGNORE INTO INVENTORYLOCATION (INVENTORYLOCATIONID, LOCATIONID, NAME, LOCATIONISCLINIC) VALUES (1, 1, 'State Office Store Room', 'N');
 -- D1 the food package (grocery) lists the counter finds by household, list id, WIC id or name (001 frmGroceryListSearch,
 -- 048 GroceryListManager.Search): two households' lists of the month from the database's making.
-INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE, AUTHORIZEDREPNAME) SELECT 'H0000101', 'W0000101', 'Rivera', 'Ana', 'M', '50000001', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'Luis Rivera';
-INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE) SELECT 'H0000102', 'W0000102', 'Moss', 'Lee', NULL, '50000002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day');
+INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE, AUTHORIZEDREPNAME) SELECT '00000101', '00000101', 'Rivera', 'Ana', 'M', '50000001', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'Luis Rivera';
+INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE) SELECT '00000102', '00000102', 'Moss', 'Lee', NULL, '50000002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day');
 -- D3 the participants of those lists, of the Central Clinic (the food distribution reports give their redemptions by
 -- agency and clinic), two pregnant women registered by clinic1 (P2: the folder shows the WIC category, which it looks up
 -- by WICSTATUS, and the demographics page asks for her staff member, race, identity and residency proofs).
-INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER, WICSTATUS, USERID, APPLICATIONDATE, RACEETHNICITY, IDENTIFICATIONPROOF, RESIDENCYPROOF, TERMINATED, HIGHRISK, ISSUANCEFREQUENCY) VALUES ('W0000101', 'H0000101', '010', '011', 'Rivera', 'Ana', 'M', '1994-03-08', 'F', 'P', 'clinic1', '2024-01-01', '1', '1', '1', 'N', 'N', '1'), ('W0000102', 'H0000102', '010', '011', 'Moss', 'Lee', NULL, '1998-09-21', 'F', 'P', 'clinic1', '2024-01-01', '1', '1', '1', 'N', 'N', '1');
+INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, DATEOFBIRTH, GENDER, WICSTATUS, USERID, APPLICATIONDATE, RACEETHNICITY, IDENTIFICATIONPROOF, RESIDENCYPROOF, TERMINATED, HIGHRISK, ISSUANCEFREQUENCY) VALUES ('00000101', '00000101', '010', '011', 'Rivera', 'Ana', 'M', '1994-03-08', 'F', 'P', 'clinic1', '2024-01-01', '1', '1', '1', 'N', 'N', '1'), ('00000102', '00000102', '010', '011', 'Moss', 'Lee', NULL, '1998-09-21', 'F', 'P', 'clinic1', '2024-01-01', '1', '1', '1', 'N', 'N', '1');
 -- Their households (a participant's save reads the member's household: Y6 resolving a potential duplicate ends one; P2
 -- the demographics page asks for the household's language and how it heard about WIC).
 INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, STATECD, ZIPCODE, COUNTYCD, LEGALMUNICIPALITYID, LOCALMUNICIPALITYID, MAILADDRESS, MAILCITY, MAILSTATE, MAILZIP, HOMELESS, MIGRANT, AUTHREPLASTNAME, AUTHREPFIRSTNAME, HOWHEARDABOUTWIC, HOUSEHOLDSIZE, LANGUAGE1, LANGUAGE1READ, LANGUAGE1SPOKEN, LANGUAGEPREFERENCE, INTERPRETERNEEDED) VALUES
-    ('H0000101', '4 Oak Road', 'ZZ', '990010000', '001', '0001', '0001', '4 Oak Road', 'Capital City', 'ZZ', '990010000', 'N', 'N', 'Rivera', 'Luis', '1', 2, 'E', 'Y', 'Y', 'E', 'N'),
-    ('H0000102', '9 Pine Lane', 'ZZ', '990020000', '001', '0001', '0001', '9 Pine Lane', 'Capital City', 'ZZ', '990020000', 'N', 'N', 'Moss', 'Lee', '1', 1, 'E', 'Y', 'Y', 'E', 'N');
+    ('00000101', '4 Oak Road', 'ZZ', '990010000', '001', '0001', '0001', '4 Oak Road', 'Capital City', 'ZZ', '990010000', 'N', 'N', 'Rivera', 'Luis', '1', 2, 'E', 'Y', 'Y', 'E', 'N'),
+    ('00000102', '9 Pine Lane', 'ZZ', '990020000', '001', '0001', '0001', '9 Pine Lane', 'Capital City', 'ZZ', '990020000', 'N', 'N', 'Moss', 'Lee', '1', 1, 'E', 'Y', 'Y', 'E', 'N');
+-- Their ids are of the form GetNextWicId and GetNextHouseholdId hand out (eight digits: the certification's income step
+-- reads a WIC id as a number); the members and households registered next take the numbers after them.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('MEMBER', 102), ('HOUSEHOLD', 102);
 -- D1 the food instruments of those lists, issued by serial number, and their items (001 frmRedemption redeems them at
 -- the counter: milk and cereal by the package, fruits and vegetables in cents of cash value), and the UPCs and PLUs the
 -- counter takes for them (EbtAuthorizedUpc: a UPC's item, price and package; PLU 4011 is weighed and priced from the
@@ -2216,14 +2231,14 @@ INSERT INTO INVENTORYITEM (INVENTORYITEMID, INVENTORYID, SERIALNBR, INVENTORYLOC
 INSERT INTO INVENTORYCONSIGNED (INVENTORYID, INVENTORYLOCATIONID, QUANTITY) VALUES (901, 2, 2);
 INSERT INTO INVENTORYCONSIGNED (INVENTORYID, INVENTORYLOCATIONID, QUANTITY) VALUES (902, 2, 10);
 
--- Fm5, Fm3 the infant formula checks of the month from the database's making, issued to Ana Rivera (W0000101) at the
+-- Fm5, Fm3 the infant formula checks of the month from the database's making, issued to Ana Rivera (00000101) at the
 -- Central Clinic and not yet paid: three paper checks (delivery system C, program 0) of the formula check type 10002,
 -- nine 12 oz cans (203) each. The bank's paid file (041 ProcessBankingFile) pays them by serial number at a vendor's stamp
 -- (VENDORSTAMP: Main Street Market's, whose peer group the payment takes); the rebate invoice (049
 -- SupplierRebateInvoiceData) bills the month's paid cans of the supplier's agreement: paid amount over the peer group's
 -- price of a can (PEERGROUPFOODITEMHISTORY), at most the cans on the check, times the rebate per can.
 INSERT INTO VENDORSTAMP (STAMPNUMBER, VENDORID, ISSUEDDATE, CREATEUSERID, CREATEDTTM) VALUES ('001002', '102', '2024-01-01', 'setup', '2024-01-01');
-INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE, PARTICIPATIONDATE, FIRSTUSEDATE, LASTUSEDATE, COMPLIANCEBUY, CREATEUSERID, CREATEDTTM) SELECT 70011, 'W0000101', '010', '011', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y%m', 'now'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'N', 'setup', '2024-01-01';
+INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE, PARTICIPATIONDATE, FIRSTUSEDATE, LASTUSEDATE, COMPLIANCEBUY, CREATEUSERID, CREATEDTTM) SELECT 70011, '00000101', '010', '011', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y%m', 'now'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'N', 'setup', '2024-01-01';
 INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, DELIVERYSYSTEMTYPE, SERIALNO, FOODINSTRUMENTTYPE, EXPIRATIONDATE, PRESENTMENTAMT, CREATEUSERID, CREATEDTTM) SELECT 70011 + n, 70011, '0', 'C', '6000001' || (n + 1), '10002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 0, 'setup', '2024-01-01' FROM (SELECT 0 AS n UNION ALL SELECT 1 UNION ALL SELECT 2);
 INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY) VALUES (70011, 203, 9), (70012, 203, 9), (70013, 203, 9);
 INSERT INTO PEERGROUPFOODITEMHISTORY (PEERGROUP, DISTRIBUTIONITEMID, CHANGEDTTIME, AVERAGEPRICE, OVERRIDEPRICE) VALUES ('1', 203, '20240101 00:00:00', 16, 0), ('2', 203, '20240101 00:00:00', 15, 0);
@@ -2265,10 +2280,10 @@ INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('FOODINSTRUMENTREDEEMED
 -- file): formula and milk to Ana Rivera and Lee Moss, 3, 10, 24 and 45 days before the database's making.
 INSERT INTO ServiceSiteRedemptionLog (Id, StateWicId, DistributionItemId, FoodItemId, FoodItemCategory, FoodItemSubcategory, Description, Quantity, ClaimAmount, PaidAmount, TransactionTypeId, Note, AgencyId, ServiceSiteId, IssuanceNumber, CreateUserId, CreateDtTm)
 SELECT id, wic, item, food, cat, '000', descr, qty, amount, amount, 6, 'Service Site Redemption', '010', '012', issuance, 'BATCHUSER', strftime('%Y-%m-%d %H:%M:%S.000', 'now', 'start of day', '-' || days || ' days', '+10 hours')
-FROM (SELECT 1 AS id, 'W0000101' AS wic, 203 AS item, 103 AS food, '03' AS cat, 'Infant formula, 12 oz can' AS descr, 4 AS qty, 63.96 AS amount, 4101 AS issuance, 3 AS days
-    UNION ALL SELECT 2, 'W0000102', 201, 101, '01', 'Milk, 1 gallon', 2, 6.98, 4102, 10
-    UNION ALL SELECT 3, 'W0000101', 203, 103, '03', 'Infant formula, 12 oz can', 3, 47.97, 4103, 24
-    UNION ALL SELECT 4, 'W0000101', 201, 101, '01', 'Milk, 1 gallon', 1, 3.49, 4103, 45);
+FROM (SELECT 1 AS id, '00000101' AS wic, 203 AS item, 103 AS food, '03' AS cat, 'Infant formula, 12 oz can' AS descr, 4 AS qty, 63.96 AS amount, 4101 AS issuance, 3 AS days
+    UNION ALL SELECT 2, '00000102', 201, 101, '01', 'Milk, 1 gallon', 2, 6.98, 4102, 10
+    UNION ALL SELECT 3, '00000101', 203, 103, '03', 'Infant formula, 12 oz can', 3, 47.97, 4103, 24
+    UNION ALL SELECT 4, '00000101', 201, 101, '01', 'Milk, 1 gallon', 1, 3.49, 4103, 45);
 
 -- F13 the participant's scanned documents (011 frmScannedDocumentInformation offers the document type "8", a receipt
 -- confirmation, for a scanned page; frmScannedDocuments shows a document's type by its description).
