@@ -1518,6 +1518,8 @@ INSERT INTO VendorOnlineApplicationParameters (VendorOnlineApplicationParameters
 INSERT INTO FUND (FUNDID, FUNDNAME, FUNDPROGRAMCD, FUNDCLASSCD, FUNDSUBCLASSCD, FUNDTYPECD, FISCALYRTYPECD, FUNDSTATUSCD, BEGINFISCALPERIOD, STATECD) VALUES (1, 'WIC food grant', 'W', 'F', 'F', 'G', 'F', 'A', 10, 'ZZ');
 INSERT INTO FUND (FUNDID, FUNDNAME, FUNDPROGRAMCD, FUNDCLASSCD, FUNDSUBCLASSCD, FUNDTYPECD, FISCALYRTYPECD, FUNDSTATUSCD, BEGINFISCALPERIOD, STATECD) VALUES (2, 'WIC nutrition services grant', 'W', 'N', 'F', 'G', 'F', 'A', 10, 'ZZ');
 INSERT INTO FISCALYEAR (FISCALYEARID, FUNDID, READYTOSEND) VALUES ('2027', 1, 'N');
+-- An agency budget fund (class A), the class the Fund Budget report offers (038 frmGenerateFundBudget).
+INSERT INTO FUND (FUNDID, FUNDNAME, FUNDPROGRAMCD, FUNDCLASSCD, FUNDSUBCLASSCD, FUNDTYPECD, FISCALYRTYPECD, FUNDSTATUSCD, BEGINFISCALPERIOD, STATECD) VALUES (3, 'Agency budget', 'W', 'A', 'F', 'G', 'F', 'A', 10, 'ZZ');
 INSERT INTO FINANCIALACCOUNT (FINACCTCD, FINACCTNAME) VALUES (1, 'Food costs');
 INSERT INTO FINANCIALACCOUNT (FINACCTCD, FINACCTNAME) VALUES (2, 'Rebates');
 -- A fund's financial accounts (FUNDFINANCIALACCT): what a journal transaction offers for the fund chosen (038 frmJournalTransaction).
@@ -1534,11 +1536,15 @@ INSERT INTO STATEMENTLINE (STMTID, STMTPAGENBR, STMTROWID, STMTROWDESC) VALUES (
 INSERT INTO STATEMENTLINE (STMTID, STMTPAGENBR, STMTROWID, STMTROWDESC) VALUES (33333, 1, 2, 'Cash');
 INSERT INTO STATEMENTLINEACCOUNT (STMTID, STMTPAGENBR, STMTROWID, FINACCTCD, NATURALACCTCD) VALUES (33333, 1, 1, 1, 5000);
 INSERT INTO STATEMENTLINEACCOUNT (STMTID, STMTPAGENBR, STMTROWID, FINACCTCD, NATURALACCTCD) VALUES (33333, 1, 2, 1, 1000);
+-- The rebate projection's and the supplier rebate's workbook templates (038 ExcelRebateProjection reads statement 10004,
+-- ExcelSupplierRebate statement 44444, each for its template's name, in Reports/).
+INSERT INTO STATEMENT (STMTID, STMTDESC, STMTTEMPLATENAME) VALUES (10004, 'Rebate Projection', 'RebateProjection.xls');
+INSERT INTO STATEMENT (STMTID, STMTDESC, STMTTEMPLATENAME) VALUES (44444, 'Supplier Rebate', 'SupplierRebate.xls');
 -- The state's invoice profile: sender, bank and signature of a rebate invoice's cover letter (049 RptRebateInvoice).
 INSERT INTO STATEINVOICEPROFILE (STATECD, SIGNATURENAME, SIGNATURETITLE, CONTACTFIRSTNAME, CONTACTLASTNAME, CONTACTTELEPHONE, RETURNADDRESS1, RETURNCITY, RETURNSTATECD, RETURNZIPCODE, BANKNAME, BANKCITY, BANKSTATECD, BANKABANBR, BANKACCOUNTNBR) VALUES ('ZZ', 'Pat Reed', 'WIC Director', 'Lee', 'Moss', '555-0100', '1 State Street', 'Capital City', 'ZZ', '99001', 'State Bank', 'Capital City', 'ZZ', '011000015', '123456789');
 -- The last fund and rebate supplier ids handed out (SEQNUMBERS, GetNextValue 'Fund' / 'REBATESUPPLIER'): a fund or
 -- supplier added in the windows takes the next id after the ones above.
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Fund', 2);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Fund', 3);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('REBATESUPPLIER', 1);
 -- The last location id handed out (GetNextValue 'Location'): an agency saved in its settings window gets its own
 -- agency-level location after the three above.
@@ -2210,14 +2216,14 @@ INSERT INTO INVENTORYCONSIGNED (INVENTORYID, INVENTORYLOCATIONID, QUANTITY) VALU
 
 -- Fm5, Fm3 the infant formula checks of the month from the database's making, issued to Ana Rivera (W0000101) at the
 -- Central Clinic and not yet paid: three paper checks (delivery system C, program 0) of the formula check type 10002,
--- nine 12 oz cans (203) each. The bank's paid file (041 ProcessBankingFile) pays them by serial number at a vendor's stamp
+-- nine 12 oz cans (203) of the powder formula (food item 103) each. The bank's paid file (041 ProcessBankingFile) pays them by serial number at a vendor's stamp
 -- (VENDORSTAMP: Main Street Market's, whose peer group the payment takes); the rebate invoice (049
 -- SupplierRebateInvoiceData) bills the month's paid cans of the supplier's agreement: paid amount over the peer group's
 -- price of a can (PEERGROUPFOODITEMHISTORY), at most the cans on the check, times the rebate per can.
 INSERT INTO VENDORSTAMP (STAMPNUMBER, VENDORID, ISSUEDDATE, CREATEUSERID, CREATEDTTM) VALUES ('001002', '102', '2024-01-01', 'setup', '2024-01-01');
 INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE, PARTICIPATIONDATE, FIRSTUSEDATE, LASTUSEDATE, COMPLIANCEBUY, CREATEUSERID, CREATEDTTM) SELECT 70011, 'W0000101', '010', '011', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y%m', 'now'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'N', 'setup', '2024-01-01';
 INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, DELIVERYSYSTEMTYPE, SERIALNO, FOODINSTRUMENTTYPE, EXPIRATIONDATE, PRESENTMENTAMT, CREATEUSERID, CREATEDTTM) SELECT 70011 + n, 70011, '0', 'C', '6000001' || (n + 1), '10002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 0, 'setup', '2024-01-01' FROM (SELECT 0 AS n UNION ALL SELECT 1 UNION ALL SELECT 2);
-INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY) VALUES (70011, 203, 9), (70012, 203, 9), (70013, 203, 9);
+INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, FOODITEMID, ITEMQUANTITY) VALUES (70011, 203, 103, 9), (70012, 203, 103, 9), (70013, 203, 103, 9);
 INSERT INTO PEERGROUPFOODITEMHISTORY (PEERGROUP, DISTRIBUTIONITEMID, CHANGEDTTIME, AVERAGEPRICE, OVERRIDEPRICE) VALUES ('1', 203, '20240101 00:00:00', 16, 0), ('2', 203, '20240101 00:00:00', 15, 0);
 INSERT INTO PEERGROUPFOODITEM (PEERGROUP, DISTRIBUTIONITEMID, AVERAGEPRICE, OVERRIDEPRICE) VALUES (1, 203, 16, 0), (2, 203, 15, 0);
 -- The Formula Supplier's agreement for those cans: its product (a 12 oz can of formula), one schedule from 2024 and the

@@ -41,8 +41,9 @@ Namespace Global.WicServicesStandIn
         ''' flag that the returned benefit page splits at its comma, the highest priority of a WIC status that the prescreening
         ''' shows and puts on the waiting list, the signature kept for an EBT card that the card history draws, the
         ''' nutrition-assessment contact flags the agent reads as a Boolean, the outcome of resolving a household's pending EBT
-        ''' issuances, an EBTIssuanceReturnCode the agent reads as a number).</summary>
-        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo", "VendorServices.GetComplainceBuyFI", "ParticipantServices.GetMaximumPriorityCode", "ParticipantServices.GetEBTCardSignature", "ParticipantServices.CheckForDuplicateNutritionAssessmentContact", "ParticipantServices.GetNutritionAssessmentExists", "ParticipantServices.GetNutritionAssessmentHasRiskFactors", "ParticipantServices.ResolveEBTPending"}
+        ''' issuances, an EBTIssuanceReturnCode the agent reads as a number, the name of a work table that the rebate projection
+        ''' writes into its SQL).</summary>
+        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo", "VendorServices.GetComplainceBuyFI", "ParticipantServices.GetMaximumPriorityCode", "ParticipantServices.GetEBTCardSignature", "ParticipantServices.CheckForDuplicateNutritionAssessmentContact", "ParticipantServices.GetNutritionAssessmentExists", "ParticipantServices.GetNutritionAssessmentHasRiskFactors", "ParticipantServices.ResolveEBTPending", "FinancialServices.GetTempTableName"}
 
         ''' <summary>The operation the calling thread answers ("Service.Operation").</summary>
         <ThreadStatic> Public Current As String
