@@ -1,7 +1,7 @@
 ' A plain stand-in for Excel (Microsoft.Office.Interop.Excel), written for this project's runs and
 ' tests: there is no Excel here. A Range is a rectangle of cells on a worksheet, or a name that is
 ' no cell address (its value is then kept under that name). Values and formulas are kept by the
-' worksheet; formats (fonts, borders, alignment ...) are kept on the Range object and do nothing.
+' worksheet (a SUM of a range reads back as its result); formats (fonts, borders, alignment ...) are kept on the Range object and do nothing.
 
 Namespace Microsoft.Office.Interop.Excel
 
@@ -190,7 +190,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property Value(Optional ByVal RangeValueDataType As Object = Nothing) As Object
             Get
                 If mName IsNot Nothing Then Return Sheet.GetNamed(mName)
-                If Row1 = Row2 AndAlso Column1 = Column2 Then Return Sheet.GetCell(Row1, Column1)
+                If Row1 = Row2 AndAlso Column1 = Column2 Then Return Calculated(Sheet.GetCell(Row1, Column1))
                 Dim values As Array = Array.CreateInstance(GetType(Object), New Integer() {Row2 - Row1 + 1, Column2 - Column1 + 1}, New Integer() {1, 1})
                 For r As Integer = Row1 To Row2
                     For c As Integer = Column1 To Column2
@@ -227,7 +227,19 @@ Namespace Microsoft.Office.Interop.Excel
             End Set
         End Property
 
-        ''' <summary>A formula is kept as its text; nothing is calculated.</summary>
+        ''' <summary>A cell's value as Excel reads it back: a SUM of a range (=SUM(H6:H8)) gives the sum of the range's
+        ''' numbers; any other value, other formulas too, as it is kept.</summary>
+        Private Function Calculated(ByVal kept As Object) As Object
+            Dim sum As Global.System.Text.RegularExpressions.Match = Global.System.Text.RegularExpressions.Regex.Match(If(TypeOf kept Is String, CStr(kept), ""), "^=SUM\(([A-Z]+[0-9]+:[A-Z]+[0-9]+)\)$", Global.System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            If Not sum.Success Then Return kept
+            Dim total As Double = 0
+            For Each one As Range In Sheet.Range(sum.Groups(1).Value)
+                If IsNumeric(one.Value) Then total += CDbl(one.Value)
+            Next
+            Return total
+        End Function
+
+        ''' <summary>A formula is kept as its text.</summary>
         Public Property Formula() As Object
             Get
                 Return Value
@@ -546,7 +558,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>Parses one side of an address; False when it is none (a name).</summary>
         Private Function ParsePart(ByVal part As String, ByRef row As Integer, ByRef column As Integer) As Boolean
-            Dim m = Text.RegularExpressions.Regex.Match(part.Replace("$", "").Trim(), "^([A-Za-z]{0,3})([0-9]{0,7})$")
+            Dim m = Global.System.Text.RegularExpressions.Regex.Match(part.Replace("$", "").Trim(), "^([A-Za-z]{0,3})([0-9]{0,7})$")
             If Not m.Success OrElse part.Trim().Length = 0 Then Return False
             column = If(m.Groups(1).Length > 0, ColumnNumber(m.Groups(1).Value), 0)
             row = If(m.Groups(2).Length > 0, CInt(m.Groups(2).Value), 0)
