@@ -34,7 +34,6 @@ Public Class frmGenerateReports
     Private Const CloseoutSummaryItemText As String = "WIC Close-Out Summary Report"
     Private Const CloseoutSummarySubItemText As String = "The close-out summary of a month."
 
-    Private Const ObligationValueReportFile As String = "ObligValOutstandingFIsIssued.rpt"
     Private Const FIRejectedReportFile As String = "FIRejectedForPayment.rpt"
 #End Region
 
@@ -188,7 +187,7 @@ Public Class frmGenerateReports
             Me.Cursor = Cursors.WaitCursor
             data = ToReportData(WIC.ServiceAgents.ServiceInstance.FinancialServices().GetObligationValueForOutstandingFIsIssued( _
                                     InvokedFromTypeEnum.UserInterface, CStr(dialog.FiscalYear), dialog.ReportBy, dialog.AgencyId, dialog.ClinicId, BusinessRules.GetReportHeading))
-            ReportManager.SendReport(New ObligValOutstandingFIsIssuedReportDefinition(data.GetReportData, data.GetReportParameters, ObligationValueReportFile), dialog.ReportDestination, WIC.Shared.Settings.PrinterType.Report, PaperOrientation.Landscape)
+            ReportManager.SendReport(New ObligValOutstandingFIsIssuedReportDefinition(data.GetReportData, data.GetReportParameters, data.ReportName), dialog.ReportDestination, WIC.Shared.Settings.PrinterType.Report, PaperOrientation.Landscape)
         End If
     End Sub
 

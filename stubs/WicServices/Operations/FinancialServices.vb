@@ -6,13 +6,16 @@
 ' the FNS-798 workbook's queries (049 FinancialManager.GetDataset) as text; the supplier rebate report (049 SupplierRebate);
 ' the fund management summary (049 FundMgmtSummary) of a federal fiscal year and natural account; the food obligations and
 ' expenditures of a month (049 FoodObligationsExpenditures); the obligation value of the fiscal year's outstanding
-' instruments (049 ObligationValueForOutstandingFIsIssued) and the close-out summary of a month (049 WICCloseoutSummary).
+' instruments (049 ObligationValueForOutstandingFIsIssued) and the close-out summary of a month (049 WICCloseoutSummary);
+' the food instruments rejected for payment in a month (the rejections the bank paid file saves, 041 ProcessBankingFile),
+' as the report's typed data set (049 dsFIRejectedForPayment) holds them.
 
 Imports WIC.FinancialManagement
 
 Namespace Global.WicServicesStandIn.Operations
 
     Public Class FinancialServices
+        Inherits WIC.Common.BusinessManagerBase
 
         ''' <summary>
         ''' The supplier's latest other invoice of the redemption month and year given (frmPrintRebateInvoice): its id,
@@ -114,6 +117,35 @@ Namespace Global.WicServicesStandIn.Operations
         ''' <summary>The close-out summary of the month (yyyymm) by clinic, agency and state (049 WICCloseoutSummary).</summary>
         Public Function GetWICCloseoutSummaryReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal reportHeading As String) As WIC.Reporting.ReportData
             Return New WICCloseoutSummary() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .ReportHeading = reportHeading}.GetReportData()
+        End Function
+
+        ''' <summary>
+        ''' The food instruments rejected for payment in the month (yyyymm): each rejection of the month with its instrument,
+        ''' the set it was issued in, its agency and the rejection reason's name, by agency, clinic and serial number.
+        ''' </summary>
+        Public Function GetFIRejectedForPaymentReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal reportHeading As String) As WIC.Reporting.ReportData
+            Dim start As New Date(CInt(selectedYearMonth.Substring(0, 4)), CInt(selectedYearMonth.Substring(4, 2)), 1)
+            Dim data As New dsFIRejectedForPayment()
+            Dim sql As String = "SELECT FIS.AGENCYID AS AgencyId, A.NAME AS AgencyName, FIS.SERVICESITEID AS ServiceSiteId, FI.SERIALNO AS SerialNo, " &
+                "FI.FOODINSTRUMENTTYPE AS FoodInstrumentType, FIS.STATEWICID AS StateWicId, FIS.WICSTATUS AS WicStatus, FIS.PRIORITY AS Priority, " &
+                "FIS.PARTICIPATIONDATE AS ParticipationDate, FIS.ISSUEDDATE AS IssueDate, R.REJECTIONDATE AS RejectedDate, R.REJECTIONCODE AS RejectionCode, " &
+                "RD.DESCRIPTION AS RejectedReason FROM FOODINSTRUMENTREJECTION R JOIN FOODINSTRUMENT FI ON FI.FOODINSTRUMENTID = R.FOODINSTRUMENTID " &
+                "LEFT JOIN FOODINSTRUMENTSET FIS ON FIS.FOODINSTRUMENTSETID = FI.FOODINSTRUMENTSETID LEFT JOIN AGENCY A ON A.AGENCYID = FIS.AGENCYID " &
+                "LEFT JOIN REFERENCEDICTIONARY RD ON RD.CATEGORY = 'REJECTREASON' AND RD.EXTERNALID = R.REJECTIONCODE " &
+                "WHERE R.REJECTIONDATE >= @start AND R.REJECTIONDATE < @end ORDER BY FIS.AGENCYID, FIS.SERVICESITEID, FI.SERIALNO"
+            Try
+                Using command As New SqlClient.SqlCommand(sql, CType(DBHelper.DatabaseConnection, SqlClient.SqlConnection)), adapter As New SqlClient.SqlDataAdapter(command)
+                    command.Parameters.AddWithValue("@start", start)
+                    command.Parameters.AddWithValue("@end", start.AddMonths(1))
+                    adapter.Fill(data.Tables("FoodInstrument"))
+                End Using
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Dim report As New WIC.Reporting.ReportData()
+            report.SetReportParameters(New WIC.Reporting.ReportParameter() {New WIC.Reporting.ReportParameter() With {.Name = "RPTHEADING", .Value = reportHeading}, New WIC.Reporting.ReportParameter() With {.Name = "SELECTEDMONTH", .Value = start.ToString("MM/yyyy")}})
+            report.SetReportData(data)
+            Return report
         End Function
 
         Private Shared Function Invoice(ByVal invoiceId As Integer, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String) As RptRebateInvoice
