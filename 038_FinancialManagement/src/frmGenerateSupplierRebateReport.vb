@@ -185,7 +185,7 @@ Public Class frmGenerateSupplierRebateReport
         Try
             ' The check/EBT options are shown only when the form was built with isEbt True.
             grpOptions.Visible = mIsEbt
-            radChecksAndEbt.Select()
+            radChecksAndEbt.Checked = True
             LoadMonthOf()
             LoadSupplier()
 

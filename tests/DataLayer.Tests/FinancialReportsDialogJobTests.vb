@@ -48,16 +48,20 @@ Public Class FinancialReportsDialogJobTests
     End Sub
 
     ''' <summary>
-    ''' Fm4 Supplier Rebate Report, Save as Spreadsheet: the workbook (statement 44444's template) of the supplier's month
-    ''' holds its product and, summed from the month's totals, the rebate of the formula paid (three checks paid 48.00 at
-    ''' 16.00 a can: nine cans at 4.00).
+    ''' Fm4 Supplier Rebate Report, Save as Spreadsheet: in a state without EBT (the dialog hides its check/EBT choice) the
+    ''' report takes the checks, and the workbook (statement 44444's template) of the supplier's month holds its product
+    ''' and, summed from the month's totals, the rebate of the formula paid (three checks paid 48.00 at 16.00 a can: nine
+    ''' cans at 4.00).
     ''' </summary>
     <Fact>
     Public Sub TheSupplierRebateSpreadsheetHoldsTheMonthsRebate()
         Dim month As New Date(Today.Year, Today.Month, 1)
         mServices.NewCentralHelper().ExecuteNonQuery(String.Format("UPDATE FOODINSTRUMENT SET PAIDAMT = 48, PAIDDATE = '{0:yyyy-MM-dd}', PEERGROUP = 1 WHERE FOODINSTRUMENTSETID = 70011", month.AddDays(2)))
         Dim data As New WIC.Reporting.ReportData()
-        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(ServiceInstance.FinancialServices().GetSupplierRebateReportData(WIC.Common.InvokedFromTypeEnum.UserInterface, month.ToString("yyyyMM"), 1, "State WIC Office", True, True), CType(data, Object))
+        Using dialog As New frmGenerateSupplierRebateReport(False)
+            GetType(frmGenerateSupplierRebateReport).GetMethod("frmGenerateSupplierRebateReport_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog, {dialog, EventArgs.Empty})
+            Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(ServiceInstance.FinancialServices().GetSupplierRebateReportData(WIC.Common.InvokedFromTypeEnum.UserInterface, month.ToString("yyyyMM"), 1, "State WIC Office", dialog.IncludeChecks, dialog.IncludeEbt), CType(data, Object))
+        End Using
 
         Dim workbook As String = WriteWorkbook(Sub() Call New ExcelSupplierRebate() With {.ReportData = data}.CreateSpreadSheet(month.ToString("yyyyMM"), 1))
 
