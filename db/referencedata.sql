@@ -2216,8 +2216,9 @@ INSERT INTO INVENTORYCONSIGNED (INVENTORYID, INVENTORYLOCATIONID, QUANTITY) VALU
 
 -- Fm5, Fm3 the infant formula checks of the month from the database's making, issued to Ana Rivera (W0000101) at the
 -- Central Clinic and not yet paid: three paper checks (delivery system C, program 0) of the formula check type 10002,
--- nine 12 oz cans (203) of the powder formula (food item 103) each. The bank's paid file (041 ProcessBankingFile) pays them by serial number at a vendor's stamp
--- (VENDORSTAMP: Main Street Market's, whose peer group the payment takes); the rebate invoice (049
+-- nine 12 oz cans (203) of the powder formula (food item 103) each. The bank's paid file (041 ProcessBankingFile) pays
+-- them by serial number at a vendor's stamp (VENDORSTAMP: Main Street Market's, whose peer group the payment takes), or
+-- rejects one (FOODINSTRUMENTREJECTION, a REJECTREASON code); the rebate invoice (049
 -- SupplierRebateInvoiceData) bills the month's paid cans of the supplier's agreement: paid amount over the peer group's
 -- price of a can (PEERGROUPFOODITEMHISTORY), at most the cans on the check, times the rebate per can.
 INSERT INTO VENDORSTAMP (STAMPNUMBER, VENDORID, ISSUEDDATE, CREATEUSERID, CREATEDTTM) VALUES ('001002', '102', '2024-01-01', 'setup', '2024-01-01');
