@@ -57,7 +57,8 @@ Public Class ParticipantReportJobTests
             m(5).Month, m(5).Year, m(6).Month, m(6).Year, m(7).Month, m(7).Year, m(8).Month, m(8).Year, m(9).Month, m(9).Year,
             m(10).Month, m(10).Year, m(11).Month, m(11).Year, m(0), first.AddMonths(1).AddDays(-1), 12, StateOfficeReportEnum.Clinic, "011", "010")
         Dim row = ds.Tables(0).Rows(0)
-        Assert.Equal("1:0", CStr(row("FIRSTMONTH")) & ":" & CStr(row("TWELVEMONTH")))
+        ' The twelfth month (this one) counts the shipped formula checks of the month (Ana Rivera's, powder formula 103).
+        Assert.Equal("1:1", CStr(row("FIRSTMONTH")) & ":" & CStr(row("TWELVEMONTH")))
     End Sub
 
     <Fact>
