@@ -9,6 +9,8 @@
 ' instruments (049 ObligationValueForOutstandingFIsIssued) and the close-out summary of a month (049 WICCloseoutSummary);
 ' the state office's Agency Check Audit Report (062 frmAgencyDateRangeWithExcelReportDialog), which nothing in the tree
 ' fills: the agency's instruments issued in a range and their participants, into 049 dsAgencyVoucherAudit.
+' the food instruments rejected for payment in a month (the rejections the bank paid file saves, 041 ProcessBankingFile),
+' as the report's typed data set (049 dsFIRejectedForPayment) holds them.
 
 Imports WIC.FinancialManagement
 
@@ -160,6 +162,27 @@ Namespace Global.WicServicesStandIn.Operations
                 DBHelper.DatabaseConnection.Close()
             End Try
         End Sub
+
+        ''' <summary>
+        ''' The food instruments rejected for payment in the month (yyyymm): each rejection of the month with its instrument,
+        ''' the set it was issued in, its agency and the rejection reason's name, by agency, clinic and serial number.
+        ''' </summary>
+        Public Function GetFIRejectedForPaymentReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedYearMonth As String, ByVal reportHeading As String) As WIC.Reporting.ReportData
+            Dim start As New Date(CInt(selectedYearMonth.Substring(0, 4)), CInt(selectedYearMonth.Substring(4, 2)), 1)
+            Dim data As New dsFIRejectedForPayment()
+            Dim sql As String = "SELECT FIS.AGENCYID AS AgencyId, A.NAME AS AgencyName, FIS.SERVICESITEID AS ServiceSiteId, FI.SERIALNO AS SerialNo, " &
+                "FI.FOODINSTRUMENTTYPE AS FoodInstrumentType, FIS.STATEWICID AS StateWicId, FIS.WICSTATUS AS WicStatus, FIS.PRIORITY AS Priority, " &
+                "FIS.PARTICIPATIONDATE AS ParticipationDate, FIS.ISSUEDDATE AS IssueDate, R.REJECTIONDATE AS RejectedDate, R.REJECTIONCODE AS RejectionCode, " &
+                "RD.DESCRIPTION AS RejectedReason FROM FOODINSTRUMENTREJECTION R JOIN FOODINSTRUMENT FI ON FI.FOODINSTRUMENTID = R.FOODINSTRUMENTID " &
+                "LEFT JOIN FOODINSTRUMENTSET FIS ON FIS.FOODINSTRUMENTSETID = FI.FOODINSTRUMENTSETID LEFT JOIN AGENCY A ON A.AGENCYID = FIS.AGENCYID " &
+                "LEFT JOIN REFERENCEDICTIONARY RD ON RD.CATEGORY = 'REJECTREASON' AND RD.EXTERNALID = R.REJECTIONCODE " &
+                "WHERE R.REJECTIONDATE >= @p0 AND R.REJECTIONDATE < @p1 ORDER BY FIS.AGENCYID, FIS.SERVICESITEID, FI.SERIALNO"
+            Fill(data.Tables("FoodInstrument"), sql, start, start.AddMonths(1))
+            Dim report As New WIC.Reporting.ReportData()
+            report.SetReportParameters(New WIC.Reporting.ReportParameter() {New WIC.Reporting.ReportParameter() With {.Name = "RPTHEADING", .Value = reportHeading}, New WIC.Reporting.ReportParameter() With {.Name = "SELECTEDMONTH", .Value = start.ToString("MM/yyyy")}})
+            report.SetReportData(data)
+            Return report
+        End Function
 
         Private Shared Function Invoice(ByVal invoiceId As Integer, ByVal numberOfBreastfed As Integer, ByVal numberOfNonBeastfed As Integer, ByVal expressMailRef As String, ByVal reportHeading As String) As RptRebateInvoice
             Return New RptRebateInvoice() With {.InvoiceID = invoiceId, .NumberBreastfed = numberOfBreastfed, .NumberNonBreastfed = numberOfNonBeastfed, .ExpressMailRef = expressMailRef, .ReportHeading = reportHeading}
