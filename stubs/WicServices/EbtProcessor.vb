@@ -6,7 +6,8 @@
 ' with return code DT75 (no account, as EBTHouseholdAccount.HasQUALATIAAccount reads it) for a household it does not
 ' hold; a set-up with the account as kept; a PIN reset or a bad PIN count reset of a card it does not hold with DT74;
 ' a card history (3100) with the cards given (created 0003, replacing an earlier 0503; the latest active, status 01,
-' the earlier 02). It takes a benefit issuance (2000) for a household whose account it holds, answering it as the
+' the earlier 02), a card recipient inquiry (3000) with the household and role it gave the card to and its status (01 the
+' role's latest card, 02 an earlier one; DT74 for a card it did not give). It takes a benefit issuance (2000) for a household whose account it holds, answering it as the
 ' gateway accepts one (the request's fields, its clinic as CLINIC_ID, return code 0000). It logs each account set-up,
 ' bad PIN count reset and benefit issuance of a household (its transaction code, date, time, return code and, for a
 ' benefit, the issuance number and each item's category, subcategory and quantity) and answers a benefit history (3300)
@@ -45,6 +46,18 @@ Namespace Global.WicServicesStandIn
                         Dim household As String = HouseholdOf(Field(request, "CARD_NUMBER").InnerText.Trim())
                         Field(request, "RETURN_CODE").InnerText = If(household Is Nothing, "DT74", "0000")
                         If household IsNot Nothing Then Log(household, request)
+                    Case "CARD_RECIPIENT_REQUEST"
+                        request = ReplyOf(request, "CARD_RECIPIENT_REPLY")
+                        Dim card As String = Field(request, "CARD_NUMBER").InnerText.Trim()
+                        Dim household As String = HouseholdOf(card)
+                        Field(request, "RETURN_CODE").InnerText = If(household Is Nothing, "DT74", "0000")
+                        If household IsNot Nothing Then
+                            Dim cards As String()() = IO.File.ReadAllLines(IO.Path.Combine(Folder, household & "_cards.txt")).Select(Function(l) l.Split("|"c)).ToArray()
+                            Dim role As String = cards.Last(Function(c) c(1) = card)(0)
+                            Field(request, "RECIPIENT_NUMBER").InnerText = household
+                            Field(request, "PRI_ALT_IND").InnerText = role
+                            Field(request, "CARD_STATUS").InnerText = If(cards.Last(Function(c) c(0) = role)(1) = card, "01", "02")
+                        End If
                     Case "WIC_BEN_HIST_REQUEST", "REDEMPTION_HISTORY_REQUEST", "WIC_ACCT_BAL_REQUEST" : request = History(request)
                     Case "WIC_BENEFIT_REQUEST"
                         Dim household As String = Field(request, "RECIPIENT_NUMBER").InnerText.Trim()

@@ -12,7 +12,10 @@
 ' empty detail; an EBT issuance's number, its pending log and its cross-reference update (009 EBTIssuanceSender), by 050 EBTIssuance
 ' as the agent's offline branch calls it, the lists and data set read from the XML the agent sends; the state office's
 ' Overpriced Checks, Bank Reconciliation Control and Initial and Closeout Participation reports (062 frmStateOfficeReportList)
-' over 050's report classes (OverpricedChecks, BankReconciliation, InitAndClosoutParticipation).
+' over 050's report classes (OverpricedChecks, BankReconciliation, InitAndClosoutParticipation); a participant's food
+' prescription of a day (062's food adjustment wizard) by 050's GetFoodPrecription, which the agent's offline branch calls
+' with the date as text; the text of an EBT processor's return code (009 EBTIssuance, CheckProcess.SendEBTVoid) by 052
+' QUALATIATransactionOutcome; a void left pending at the processor, logged by 055 EBTBenefitMessage.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -84,6 +87,25 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function GetBatchIssueDetailByFISet(ByVal FoodInstrumentSetId As Integer) As String
             Dim detail As WIC.FoodInstruments.BatchIssueDetail = New WIC.FoodInstruments.FoodInstrumentsManager().GetBatchIssueDetailByFISet(FoodInstrumentSetId)
             Return If(detail Is Nothing, "", Answers.TranslatorXml(detail))
+        End Function
+
+        ''' <summary>A participant's food prescription of a day (062's food adjustment wizard), as the agent's offline branch reads it (050's GetFoodPrecription, the date as its text).</summary>
+        Public Function GetFoodPrescription(ByVal stateWicId As String, ByVal prescriptionDate As Date) As WIC.FoodInstruments.FoodPrescription
+            Return New WIC.FoodInstruments.FoodInstrumentsManager().GetFoodPrecription(stateWicId, CStr(prescriptionDate))
+        End Function
+
+        ''' <summary>The text of an EBT processor's return code for a transaction type, as 052 QUALATIATransactionOutcome gives it from the error codes (JPMTRANSCODE).</summary>
+        Public Function GetQualatiaErrorMessage(ByVal TransactionType As String, ByVal ErrorCode As String) As String
+            Dim outcome As New Ralrivel.PrineTix.QUALATIATransactionOutcome(New Ralrivel.PrineTix.dsQUALATIATransactionOutcome())
+            outcome.LoadErrorCodes()
+            outcome.AddError(TransactionType, ErrorCode)
+            Return outcome.ErrorText()
+        End Function
+
+        ''' <summary>A household's void the EBT processor did not answer, logged as pending (EBTPENDING_HOUSEHOLDS) by 055 EBTBenefitMessage.</summary>
+        Public Function EbtVoidLogAsEbtPending(ByVal ErrorCode As String, ByVal householdID As String, ByVal StateWicId As String, ByVal HouseholdChangeId As String) As String
+            Call New WIC.Participant.EBTBenefitMessage(New WIC.Participant.dsEBTBenefitMessage(), "").LogAsEBTPending(ErrorCode, householdID, StateWicId, HouseholdChangeId)
+            Return String.Empty
         End Function
 
         Private Shared Function AsText(ByVal mode As WIC.Common.Utilities.EBTBenefitMessageMode) As String

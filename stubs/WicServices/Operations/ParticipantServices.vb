@@ -8,7 +8,11 @@
 ' cardholders in EBTPROXYDATA (055 EBTProxy); an EBT issuance's benefit message (009 EBTIssuanceSender, F5), sent to the
 ' processor by 055's ParticipantManager and answered as the reply's data set XML, which the sender reads; the Enrollees by
 ' County/Municipality report (062 frmEnrolleesbyCounty) over 055 EnrolleesByCountyMunicipality and the BMI report (062
-' frmStateOfficeReportList) over 055 WeightStatusBMIReport.
+' frmStateOfficeReportList) over 055 WeightStatusBMIReport; the household of an EBT card (030 search by card number) as the
+' processor answers 055 EBTHouseholdIDRecord's card recipient inquiry, as the record's data set XML the list reads; the
+' food instrument item details of an EBT benefit message (CheckProcess.SendEBTVoid, 062's food adjustment wizard), saved
+' by 055 EBTBenefitMessage (to the pending table when the message failed); the household-change proxies (062
+' frmHHGuidedScript: the representatives' birth dates kept for the old household) and a proxy's birth date (055 EBTProxy).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -138,6 +142,38 @@ Namespace Global.WicServicesStandIn.Operations
         ''' <summary>The signature a cardholder gives for a card (062 frmEBTCaptureCardESignature), saved as 055 EBTCardSignature saves it; its id.</summary>
         Public Function SaveEBTCardSignature(ByVal agencyID As String, ByVal clinicID As String, ByVal stateWicID As String, ByVal firstName As String, ByVal lastName As String, ByVal proxyID As String, ByVal PAN As String, ByVal signature As String) As String
             Return New WIC.Participant.EBTCardSignature().SaveEBTCardSignature(agencyID, clinicID, stateWicID, firstName, lastName, proxyID, PAN, signature)
+        End Function
+
+        ''' <summary>The household and card status the EBT processor holds for a card (3000), as the data set XML the list reads.</summary>
+        Public Function LoadEBTHouseholdID(ByVal panNumber As String, ByVal computerName As String, ByVal clinicId As String, ByVal agencyId As String) As String
+            Dim record As New WIC.Participant.EBTHouseholdIDRecord(New WIC.Participant.dsEBTHouseholdIDRecord(), computerName)
+            Dim info As Ralrivel.PrineTix.QUALATIAConnectionInfo = ConnectionInfo()
+            Dim message As String = record.GetSerializedQUALATIAHouseholdIDQueryMessage(panNumber, info, clinicId, agencyId)
+            Try
+                record.DeserializeQUALATIAHouseholdIDResponse(New Ralrivel.PrineTix.QUALATIATransaction().SendOnlineTransaction(message, "3000", "BATCHUSR", computerName, info.CardRecipientSOAPAction, info))
+            Catch ex As Exception When CType(record.DataSet, DataSet).Tables("EBTHouseholdIDRecord").Rows.Count > 0
+                ' The processor's return code (DT..) goes back in the record, which the list reads.
+            End Try
+            Return record.DataSet.GetXml()
+        End Function
+
+        ''' <summary>The item details of an EBT benefit message (its data set XML), saved to the pending table when the message failed.</summary>
+        Public Function SaveFoodInstrumentItemDetails(ByVal dsEBTBenefitMessageXML As String, ByVal blnPendingTableWrite As Boolean) As String
+            Dim data As New WIC.Participant.dsEBTBenefitMessage()
+            data.ReadXml(New StringReader(dsEBTBenefitMessageXML))
+            Dim message As New WIC.Participant.EBTBenefitMessage(data, "")
+            If blnPendingTableWrite Then message.SavePendingFoodInstrumentItemDetail() Else message.SaveFoodInstrumentItemDetail()
+            Return String.Empty
+        End Function
+
+        ''' <summary>The birth dates kept for the representatives of a household a member leaves (household change).</summary>
+        Public Function GetProxyDataHHChange(ByVal householdID As String) As DataSet
+            Return GetProxyData(householdID)
+        End Function
+
+        ''' <summary>A representative's birth date kept for the member (EBTPROXYDATA), as 055 EBTProxy reads it.</summary>
+        Public Function GetProxyDOB(ByVal stateWidId As String, ByVal sequenceNumber As String) As String
+            Return New WIC.Participant.EBTProxy(New WIC.Participant.dsEBTProxy()).LoadProxyDOB(stateWidId, sequenceNumber)
         End Function
 
         Public Function SaveProxyDOB(ByVal stateWicID As String, ByVal proxySeqNumber As String, ByVal dateOfBirth As Date, ByVal householdId As String) As String
