@@ -1,0 +1,110 @@
+''' <summary>
+''' Issues 50/51 at the online North Clinic (EBT): the participant and food instrument operations the Participant List and
+''' Folder call online, through the web services stand-in as the clients call them; Print Benefits after an EBT issuance.
+''' </summary>
+Public Class NorthClinicEbtJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+        WIC.ServiceAgents.ServiceInstance.ParticipantServices().Url = mServices.Url & "Wic.Services/ParticipantServices.asmx"
+        WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().Url = mServices.Url & "Wic.Services/FoodInstrumentService.asmx"
+        mServices.NewCentralHelper().ExecuteNonQuery("UPDATE EBTCONNECTIONINFO SET VALUE = '" & mServices.Url & "EBTProcessor' WHERE NAME = 'SOAPURI'")
+    End Sub
+
+    ''' <summary>030 search by card number (ValidatePAN): the household the processor gave the card to, its card active; a card it never gave is no household's.</summary>
+    <Fact>
+    Public Sub ACardNumberGivesTheHouseholdTheProcessorGaveItTo()
+        Dim account As New WIC.Participant.EBTHouseholdAccount(New WIC.Participant.dsEBTHouseholdAccount(), "vm")
+        account.AddDemographicInfo("30000051", WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, "5555550151", "Ada", "", "Moss", "1 Birch Street", "", "Capital City", "ZZ", "99002", Today.AddYears(-28), "012", "3"c)
+        account.SetSPIRITCardholderID(WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, "30000511")
+        account.IssueCard("6001234567890513", WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary)
+        Dim xml As String = Nothing
+        Call New WIC.Common.DataSetTranslator().WriteXMLResponse(account.DataSet, xml, "", "")
+        Dim services = WIC.ServiceAgents.ServiceInstance.ParticipantServices()
+        Call New WIC.Common.DataSetTranslator().CheckForException(services.SaveEBTHouseholdAccount(xml, "012", "010", False))
+
+        Dim record As New WIC.Participant.dsEBTHouseholdIDRecord()
+        record.ReadXml(New IO.StringReader(services.LoadEBTHouseholdID("6001234567890513", "vm", "012", "010")))
+        Dim found As New WIC.Participant.EBTHouseholdIDRecord(record, "vm")
+        Assert.Equal("30000051", CStr(found.HOUSEHOLD_ID).Trim())
+        Assert.Equal("01", CStr(found.CARD_STATUS_CODE))
+        Assert.Contains("DT", services.LoadEBTHouseholdID("6001234567890999", "vm", "012", "010"))
+    End Sub
+
+    ''' <summary>062 food adjustment wizard (formula replacement): the participant's prescription of a day, read online through the agent.</summary>
+    <Fact>
+    Public Sub APrescriptionOfADayIsReadOnlineWithItsItems()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODPRESCRIPTION (STATEWICID, PRESCRIPTIONDATE, WICSTATUS, FOODPRESCRIPTIONTYPEID, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ('30000521', '2026-12-01', 'I', 1, 'N', 'setup', '2026-12-01')")
+        central.ExecuteNonQuery("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('30000521', '2026-12-01', 103, 9, 'setup', '2026-12-01')")
+
+        Dim prescription = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent().GetFoodPrescription("30000521", #12/1/2026#)
+        Assert.False(prescription.IsNew)
+        Assert.Equal(103, CInt(prescription.FoodPrescriptionItems(0).FoodItemId))
+    End Sub
+
+    ''' <summary>009 SendEBTVoid / the wizard's Send EBT Data: the benefit message's item details are saved (a failed message's to the pending table).</summary>
+    <Fact>
+    Public Sub ABenefitMessagesItemDetailsAreSaved()
+        Dim message As New WIC.Participant.EBTBenefitMessage(New WIC.Participant.dsEBTBenefitMessage(), "vm")
+        message.AddFoodInstrumentItemDetailRow("0", "02", "01", "7", "3", "2", "clinic1", "clinic1", "0", "0", "530001", "0", "30000053")
+        Dim xml As String = Nothing
+        Call New WIC.Common.DataSetTranslator().WriteXMLResponse(message.DataSet, xml, "", "")
+        WIC.ServiceAgents.ServiceInstance.ParticipantServices().SaveFoodInstrumentItemDetails(xml, False)
+        Assert.Equal(3D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT ITEMQUANTITY FROM FOODINSTRUMENTITEMDETAIL WHERE FOODINSTRUMENTID = 530001")))
+    End Sub
+
+    ''' <summary>009 EBTIssuance / SendEBTVoid on a processor error: the text of its return code for the transaction.</summary>
+    <Fact>
+    Public Sub AProcessorReturnCodeIsGivenAsItsText()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('JPMTRANSCODE', '2010DT41', 'Benefit not available', 1, 'Y', 'Y', 'N')")
+        Dim text As String = ""
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().GetQualatiaErrorMessage("2010", "DT41"), text)
+        Assert.Contains("Benefit not available (DT41)", text)
+    End Sub
+
+    ''' <summary>SendEBTVoid when the processor does not answer and Retry is declined: the household's void is pending (code 7).</summary>
+    <Fact>
+    Public Sub AnUnansweredVoidIsLoggedAsPending()
+        WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices().EbtVoidLogAsEbtPending("7", "30000055", "30000551", "0")
+        Assert.Equal("7", mServices.NewCentralHelper().ExecuteScalar("SELECT ERRORCODE FROM EBTPENDING_HOUSEHOLDS WHERE HOUSEHOLDID = '30000055' AND STATEWICID = '30000551'"))
+    End Sub
+
+    ''' <summary>062 Change Household (EBT): the representatives' birth dates kept for the old household, and one proxy's by the member.</summary>
+    <Fact>
+    Public Sub TheOldHouseholdsProxiesAndAProxysBirthDateAreRead()
+        Dim services = WIC.ServiceAgents.ServiceInstance.ParticipantServices()
+        services.SaveProxyDOB("30000561", "2", #3/7/1985#, "30000056")
+
+        Dim proxies As New WIC.Participant.dsEBTProxy()
+        proxies.ReadXml(New IO.StringReader(services.GetProxyDataHHChange("30000056")))
+        Assert.Equal(#3/7/1985#, New WIC.Participant.EBTProxy(proxies).GetProxyDOBHHChange("2", "30000056"))
+        Dim dob As String = ""
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(services.GetProxyDOB("30000561", "2"), dob)
+        Assert.Equal(#3/7/1985#, CDate(dob))
+    End Sub
+
+    ''' <summary>Issue 51: Print Benefits after an EBT issuance (009 frmEBTBenefitIssuanceReport) loads its definition and shows the benefits issued.</summary>
+    <Fact>
+    Public Sub PrintBenefitsShowsTheBenefitsIssued()
+        Dim data As New WIC.FoodInstruments.dsBenefitIssuanceReport()
+        data.NameMonthItem.AddNameMonthItemRow("30000057", "Nora Hale, 30000571", 0, "Nora Hale", "December 2026", "Milk, gallon", 4D)
+        data.NameMonthItem.AddNameMonthItemRow("30000057", "Nora Hale, 30000571", 0, "Nora Hale", "December 2026", "Cereal", 36D)
+        Dim output As String = IO.Path.Combine(IO.Path.GetTempPath(), "wic-ebt-issuance-" & Guid.NewGuid().ToString("N") & ".pdf")
+
+        Dim definition As New WIC.Windows.FoodInstruments.EBT_BenefitIssuance(data)
+        ' The definition the window names, beside bin/ (the test runner's base folder has no closing separator).
+        definition.ReportPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Reports", "EBT_BenefitIssuance.rpt")
+        Call New WIC.Windows.Reporting.ReportEngine().CreateReport(definition, New WIC.Windows.Reporting.PDFOutputSettings(output))
+
+        Dim text As String = IO.File.ReadAllText(output)
+        Assert.Contains("Milk, gallon", text)
+        Assert.Contains("Cereal", text)
+        IO.File.Delete(output)
+    End Sub
+
+End Class
