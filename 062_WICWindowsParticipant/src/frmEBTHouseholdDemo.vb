@@ -1309,11 +1309,11 @@ Partial Public Class frmEBTHouseholdDemo
 
     Private Sub frmEBTHouseholdDemo_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' The save prompt only appears with unsaved account changes. Yes and Cancel both keep
-            ' the form open and nothing is saved from here, so the user must still use Send EBT
-            ' Data.
+            ' The save prompt only appears with unsaved account changes. Yes sends them as Send EBT
+            ' Data does (which closes the form once they are saved); Cancel keeps the form open.
             If mEbtHouseholdAccount.HasAccountChanges(EBTHouseholdAccountActionCode.Primary) Or mEbtHouseholdAccount.HasAccountChanges(EBTHouseholdAccountActionCode.Alternate) Then
-                If MsgBox("Do you want to save your changes?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, Me.Text) = MsgBoxResult.No Then
+                Dim answer As MsgBoxResult = MsgBox("Do you want to save your changes?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, Me.Text)
+                If answer = MsgBoxResult.No Then
                     'user does not want to save changes.  Allow the exit.
                     Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                 Else
@@ -1323,6 +1323,7 @@ Partial Public Class frmEBTHouseholdDemo
                     ' set the dialog result to "None" so that the form does not close
                     ' when the user calls this form with Sub Main.
                     Me.DialogResult = System.Windows.Forms.DialogResult.None
+                    If answer = MsgBoxResult.Yes Then BeginInvoke(New MethodInvoker(AddressOf btnSendEBTData.PerformClick))
                 End If
             End If
 
