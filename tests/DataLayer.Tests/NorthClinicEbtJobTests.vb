@@ -88,6 +88,49 @@ Public Class NorthClinicEbtJobTests
         Assert.Equal(#3/7/1985#, CDate(dob))
     End Sub
 
+    ''' <summary>
+    ''' F7 EBT Household Demographics with an account change not yet sent: Exit asks "Do you want to save your changes?"
+    ''' once, and Yes sends the account to the processor as Send EBT Data does and closes the window.
+    ''' </summary>
+    <Fact>
+    Public Sub ExitAnsweredYesSendsTheAccountAndCloses()
+        CType(Threading.Thread.CurrentPrincipal, WIC.Security.IStaffMember).SetLocation(New WIC.Security.Location With {.AgencyId = "010", .ClinicId = "012"})
+        Dim account As New WIC.Participant.EBTHouseholdAccount(New WIC.Participant.dsEBTHouseholdAccount(), "vm")
+        account.AddDemographicInfo("30000058", WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, "5555550158", "Ida", "", "Lane", "8 Birch Street", "", "Capital City", "ZZ", "99002", Today.AddYears(-31), "012", "3"c)
+        account.SetSPIRITCardholderID(WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, "30000581")
+        Dim asked As Integer
+        ' The message boxes answered as the user does: Yes to the save question, OK to "saved".
+        Dim user As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler user.Tick, Sub()
+                                  For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
+                                      For Each button As System.Windows.Forms.Button In box.Controls.OfType(Of System.Windows.Forms.Button)()
+                                          Dim text As String = button.Text.Replace("&", "")
+                                          If box.GetType().Name.Contains("MessageBox") AndAlso (text = "Yes" OrElse text = "OK") Then
+                                              If text = "Yes" Then asked += 1
+                                              button.PerformClick()
+                                              Exit For
+                                          End If
+                                      Next
+                                  Next
+                              End Sub
+        Using window As New WIC.Windows.Participant.frmEBTHouseholdDemo()
+            window.EBTHouseholdAccount = account
+            window.Show()
+            user.Start()
+            window.Close()
+            Dim until As Date = Now.AddSeconds(30)
+            While window.Visible AndAlso Now < until
+                System.Windows.Forms.Application.DoEvents()
+            End While
+            user.Stop()
+            Assert.Equal(System.Windows.Forms.DialogResult.OK, window.DialogResult)
+        End Using
+        Assert.Equal(1, asked)
+        Dim loaded As New WIC.Participant.dsEBTHouseholdAccount()
+        loaded.ReadXml(New IO.StringReader(WIC.ServiceAgents.ServiceInstance.ParticipantServices().LoadEBTHouseholdAccount("30000058", "vm", False, "012", "010")))
+        Assert.Equal("Lane", loaded.EBTAccount(0).LastName.Trim())
+    End Sub
+
     ''' <summary>Issue 51: Print Benefits after an EBT issuance (009 frmEBTBenefitIssuanceReport) loads its definition and shows the benefits issued.</summary>
     <Fact>
     Public Sub PrintBenefitsShowsTheBenefitsIssued()
