@@ -10593,6 +10593,20 @@ SELECT CAST(x.TableKey AS varchar(6)) AS VENDORID, IFNULL(c.FirstName, '') || ' 
 FROM ContactCrossRef x JOIN Contact c ON c.ContactID = x.ContactID
 WHERE x.TableName = 'VENDOR' AND x.ContactType = 'Owner' AND x.Active = 'Y';
 
+-- v_Owner (059 VendorManager GetOwner, GetOwners, GetVendorOwners; 066 frmOwners): each vendor's owner (ContactCrossRef of
+-- table VENDOR, type Owner, which 064 frmOwnerInfo writes) with its contact, its physical address (AddressCrossRef of
+-- table ContactXR, type Phys) and the vendor's trade name.
+CREATE VIEW v_Owner AS
+SELECT x.ContactCrossRefID, CAST(x.TableKey AS varchar(6)) AS VendorID, v.TRADENAME AS VendorName, c.Salutation, c.LastName,
+       c.FirstName, c.MiddleInitial, a.Address1, a.Address2, a.City, a.StateCd AS StateCD, a.ZIPCode, c.Telephone, c.SSN,
+       c.NonWICStores, c.WICStores, NULL AS UpdateRecord, c.CreateUserID, c.CreateDtTm, c.ModifyUserID, c.ModifyDtTm,
+       c.ContactID, ax.AddressCrossRefID, a.AddressID
+FROM ContactCrossRef x JOIN Contact c ON c.ContactID = x.ContactID
+LEFT JOIN VENDOR v ON v.VENDORID = CAST(x.TableKey AS varchar(6))
+LEFT JOIN AddressCrossRef ax ON ax.TableName = 'ContactXR' AND ax.TableKey = CAST(x.ContactCrossRefID AS varchar(10)) AND ax.AddressType = 'Phys'
+LEFT JOIN Address a ON a.AddressID = ax.AddressID
+WHERE x.TableName = 'VENDOR' AND x.ContactType = 'Owner';
+
 -- V_VENDOR_PENDING_PRICELISTITEMS (a view in the product; a table here): Mapping/VendorPendingPriceListItemsMapping.vb
 CREATE TABLE V_VENDOR_PENDING_PRICELISTITEMS (
     VendorId varchar(6) NULL,

@@ -572,12 +572,12 @@ Public Class frmMaintainImagesAndLogos
         Try
             ' Header clicks carry an index of -1 and are ignored.
             If TypeOf sender Is DataGridView AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-                Dim oColumn As DataGridViewColumn = CType(sender.Columns(e.ColumnIndex), DataGridViewColumn)
+                Dim oColumn As DataGridViewColumn = CType(sender, DataGridView).Columns(e.ColumnIndex)
                 Select Case oColumn.Name.ToUpper()
                     Case Constants.IsActiveEditColumn
                         ' Checkbox cells are locked per row on binding; outside Edit mode a click
                         ' only shows the can't-perform message.
-                        If CType(sender.Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewCheckBoxCell).ReadOnly Then
+                        If CType(CType(sender, DataGridView).Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewCheckBoxCell).ReadOnly Then
                             Me.ShowCantPerform("edit")
                             Exit Sub
                         End If
@@ -599,13 +599,13 @@ Public Class frmMaintainImagesAndLogos
         Try
             'When column is not created at designer time!
             If TypeOf sender Is DataGridView Then
-                Dim oColumn As DataGridViewColumn = CType(sender.Columns(e.ColumnIndex), DataGridViewColumn)
+                Dim oColumn As DataGridViewColumn = CType(sender, DataGridView).Columns(e.ColumnIndex)
                 Select Case oColumn.Name.ToUpper()
 
                     Case Constants.IsActiveEditColumn
                         ' Every change to an Active checkbox is saved at once, with no batching or
                         ' undo.
-                        Me.UpdateIsActive(sender.Rows(e.RowIndex).DataBoundItem)
+                        Me.UpdateIsActive(CType(sender, DataGridView).Rows(e.RowIndex).DataBoundItem)
 
                 End Select
             End If

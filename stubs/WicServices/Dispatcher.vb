@@ -61,6 +61,8 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices.GetPreviousNutritionAssessmentAnswers", "GetPreviousAnswers"},
             {"SystemService.IsClinicsUsedByAnotherUser", "IsClinicUsedByAnotherUser"},
             {"SystemService.RecordStaffActivity", "RecordStaffTask"},
+            {"SystemService.SaveLegalMunicipality", "SaveLegalMuncipality"},
+            {"SystemService.SaveLocalMunicipality", "SaveLocalMuncipality"},
             {"CalendarServices.IsApptScheduledForDuration", "AppointmentsScheduledForResourceDateTimeDuration"},
             {"DirectDistributionServices.SaveGroceryListTrans", "SaveDirectDistTrans"},
             {"VendorServices.GetAllUPCsWithDI", "GetAllUPCsWithADistributionID"},
@@ -68,7 +70,8 @@ Namespace Global.WicServicesStandIn
             {"VendorServices.GetZones", "GetZone"},
             {"VendorServices.SaveVendorZones", "SaveVendorZone"},
             {"VendorServices.SendLetters", "SaveLettersSent"},
-            {"VendorServices.UpdateViolationForViolationAlertFlag", "UpdateViolationAlertFlag"}
+            {"VendorServices.UpdateViolationForViolationAlertFlag", "UpdateViolationAlertFlag"},
+            {"VendorServices.DeleteOwner", "DeletePartnershipOwner"}
         }
 
         ''' <summary>The client proxies' operations by service and operation name: what the client sends and reads.</summary>

@@ -12,7 +12,11 @@
 ' empty detail; an EBT issuance's number, its pending log and its cross-reference update (009 EBTIssuanceSender), by 050 EBTIssuance
 ' as the agent's offline branch calls it, the lists and data set read from the XML the agent sends; the state office's
 ' Overpriced Checks, Bank Reconciliation Control and Initial and Closeout Participation reports (062 frmStateOfficeReportList)
-' over 050's report classes (OverpricedChecks, BankReconciliation, InitAndClosoutParticipation).
+' over 050's report classes (OverpricedChecks, BankReconciliation, InitAndClosoutParticipation); the UPCs' MAR calculation
+' methods and each EBT category and subcategory's most common one (040 frmMARCalculationMethod, 066 frmUPC) and their save
+' by 050's EBTMARCalculationMethod; the national UPC file of the authorized UPCs (066 frmUPCs' exports), the previous
+' version the import keeps (050 NationalUPCFile's backup) and its restore; the category/subcategory and approved product
+' list files sent to the EBT processor (066 frmUPCs), as 041's SendEbtBatchFiles sends them.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -77,8 +81,91 @@ Namespace Global.WicServicesStandIn.Operations
             Dim data As New WIC.FoodInstruments.dsNationalUPCFile()
             data.ReadXml(New IO.StringReader(dsXML))
             Dim upcFile As New WIC.FoodInstruments.NationalUPCFile(data)
+            upcFile.BackupExistingUpcData()
+            upcFile.BackupExistingAplTypeData()
+            upcFile.CleanUpUpcHistory()
+            upcFile.CleanUpAplTypeHistory()
             upcFile.SaveNationalUPCData(appendUPCs)
             Return upcFile.DataSet.GetXml()
+        End Function
+
+        ''' <summary>The version of the UPCs kept on the date given put back (066 frmUPCRestore), by 050's NationalUPCFile.</summary>
+        Public Function RestoreNationalUPCFile(ByVal restoreDate As Date) As String
+            Dim upcFile As New WIC.FoodInstruments.NationalUPCFile(New WIC.FoodInstruments.dsNationalUPCFile())
+            upcFile.RestoreUpcData(restoreDate)
+            upcFile.RestoreAplTypeData(restoreDate)
+            Return ""
+        End Function
+
+        ''' <summary>The authorized UPCs as the national UPC file's records (066 frmUPCs writes them out): amounts in hundredths,
+        ''' dates as yyyyMMdd, the category and subcategory's descriptions and the UPC's approved product list types.</summary>
+        Public Function LoadNationalUPCFile() As String
+            Dim data As New WIC.FoodInstruments.dsNationalUPCFile()
+            Try
+                DBHelper.FillTable("SELECT 'D1' AS RecordIdentificationCode, CAST(ROW_NUMBER() OVER (ORDER BY u.UPCCD) + 1 AS varchar(6)) AS RecordSequenceNumber, " &
+                    "'01' AS MessageTypeIdentifier, u.UPCCD AS UPC_PLU, COALESCE(u.UPCDESCRIPTION, '') AS ItemDescription, COALESCE(u.FOODCATEGORYCD, '') AS CategoryCode, " &
+                    "COALESCE(c.FOODCATDESCRIPTION, '') AS CategoryDescription, COALESCE(u.FOODSUBCATEGORYCD, '') AS SubcategoryCode, COALESCE(c.FOODSUBCATDESCRIPTION, '') AS SubcategoryDescription, " &
+                    "COALESCE(u.UNITOFMEASURECD, '') AS UnitOfMeasure, CAST(CAST(ROUND(COALESCE(u.UPCPACKAGESIZEUNITS, 0) * 100, 0) AS int) AS varchar(5)) AS PackageSize, " &
+                    "CAST(CAST(ROUND(COALESCE(u.QUANTITY, 0) * 100, 0) AS int) AS varchar(5)) AS BenefitQuantity, COALESCE(u.BENEFITUNIT, '') AS BenefitUnit, " &
+                    "CAST(CAST(ROUND(COALESCE(u.ITEMPRICE, 0) * 100, 0) AS int) AS varchar(6)) AS ItemPrice, COALESCE(u.PRICETYPE, '') AS PriceType, " &
+                    "COALESCE(u.CARDACCEPTORIDENTIFICATIONCODE, '') AS CardAcceptorIdentificationCode, COALESCE(strftime('%Y%m%d', u.STARTDATE), '') AS EffectiveDate, " &
+                    "COALESCE(strftime('%Y%m%d', u.ENDDATE), '') AS EndDate, COALESCE(NULLIF(u.UPCPLUDATALENGTH, ''), CAST(length(u.UPCCD) AS varchar(2))) AS UPCPluDataLength, " &
+                    "CAST(COALESCE(u.PURCHASEINDICATOR, 0) AS varchar(1)) AS PurchaseIndicator, COALESCE(u.REBATEITEM, '') AS RebateItem, COALESCE(u.SHORTPRODUCTDESCRIPTION, '') AS ShortProductDescription, " &
+                    "COALESCE((SELECT group_concat(a.APLTYPE, ',') FROM EBTUPCAPLTYPE a WHERE a.UPCCD = u.UPCCD), '') AS APLTypes, " &
+                    "COALESCE((SELECT group_concat(d.DESCRIPTION, ', ') FROM EBTUPCAPLTYPE a JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'APLTYPE' AND d.EXTERNALID = a.APLTYPE WHERE a.UPCCD = u.UPCCD), '') AS APLTypesDescription " &
+                    "FROM EbtAuthorizedUpc u LEFT JOIN EBTFOODCATSUBCATEGORY c ON c.FOODCATEGORYCD = u.FOODCATEGORYCD AND c.FOODSUBCATEGORYCD = u.FOODSUBCATEGORYCD ORDER BY u.UPCCD", data.Tables("UPCFileExport"))
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Return data.GetXml()
+        End Function
+
+        ''' <summary>The category/subcategory file sent to the EBT processor's folder (EBTCONNECTIONINFO), as 041's
+        ''' SendEbtBatchFiles sends it; the outcome's data set as XML.</summary>
+        Public Function TransmitCatSubcatFile() As String
+            Dim connection As New Ralrivel.PrineTix.QUALATIAConnectionInfo(New Ralrivel.PrineTix.dsQUALATIAConnectionInfo())
+            connection.LoadConnectionInfo()
+            Dim catSubcatFile As New WIC.FoodInstruments.QUALATIACatSubcatFile(New WIC.FoodInstruments.dsQUALATIACatSubcatFile())
+            catSubcatFile.LoadCatSubcatFile(True)
+            Dim outcome As New Ralrivel.PrineTix.QUALATIATransactionOutcome(New Ralrivel.PrineTix.QUALATIATransaction().SendBatchFile(catSubcatFile.GetCatSubcatFileText(), connection.CatSubcatTransactionType, catSubcatFile.UserID, connection.CatSubcatFileName, connection.FileSendPath, "", connection.FileArchivePath))
+            If Not outcome.HasErrors Then catSubcatFile.UpdateCatSubcatLastTransmitDate()
+            Return outcome.DataSet.GetXml()
+        End Function
+
+        ''' <summary>The approved product list file sent likewise.</summary>
+        Public Function TransmitAPLFile() As String
+            Dim connection As New Ralrivel.PrineTix.QUALATIAConnectionInfo(New Ralrivel.PrineTix.dsQUALATIAConnectionInfo())
+            connection.LoadConnectionInfo()
+            Dim aplFile As New WIC.FoodInstruments.JPMAPLFile(New WIC.FoodInstruments.dsJPMAPLFile())
+            aplFile.LoadAPLFile(True)
+            Dim outcome As New Ralrivel.PrineTix.QUALATIATransactionOutcome(New Ralrivel.PrineTix.QUALATIATransaction().SendBatchFile(aplFile.GetAPLFileText(), connection.APLTransactionType, aplFile.UserID, connection.APLFileName, connection.FileSendPath, "", connection.FileArchivePath))
+            If Not outcome.HasErrors Then aplFile.UpdateAPLLastTransmitDate()
+            Return outcome.DataSet.GetXml()
+        End Function
+
+        ''' <summary>Each UPC's MAR calculation method (includeUPCs) and each EBT category and subcategory's most common one,
+        ''' as the XML of 050's dsEBTMARCalculationMethod.</summary>
+        Public Function GetMARCalculationMethods(ByVal includeUPCs As Boolean) As String
+            Dim data As New WIC.FoodInstruments.dsEBTMARCalculationMethod()
+            Dim counts As New DataTable()
+            Try
+                DBHelper.FillTable("SELECT FOODCATEGORYCD, FOODSUBCATEGORYCD, MARCalcMethod, COUNT(*) AS N FROM EbtAuthorizedUpc WHERE FOODCATEGORYCD IS NOT NULL AND FOODSUBCATEGORYCD IS NOT NULL AND MARCalcMethod IS NOT NULL GROUP BY FOODCATEGORYCD, FOODSUBCATEGORYCD, MARCalcMethod ORDER BY N DESC", counts)
+                If includeUPCs Then DBHelper.FillTable("SELECT UPCCD, COALESCE(MARCalcMethod, '') AS MARCalcMethod, UPCDESCRIPTION, FOODCATEGORYCD, FOODSUBCATEGORYCD, '' AS Flag FROM EbtAuthorizedUpc ORDER BY UPCCD", data.Tables("MARCalculationMethod"))
+            Finally
+                DBHelper.DatabaseConnection.Close()
+            End Try
+            Dim mostCommon As DataTable = data.Tables("MostCommonCalculationMethod")
+            For Each row As DataRow In counts.Rows
+                If mostCommon.Rows.Find({row(0), row(1)}) Is Nothing Then mostCommon.Rows.Add(row(0), row(1), row(2))
+            Next
+            Return data.GetXml()
+        End Function
+
+        ''' <summary>The UPCs' methods changed (flag U) saved by 050's EBTMARCalculationMethod; the methods read back.</summary>
+        Public Function SaveMARCalculationMethods(ByVal dsXML As String) As String
+            Dim data As WIC.FoodInstruments.dsEBTMARCalculationMethod = CType(WIC.Common.Utilities.FromXMLToObject(dsXML, GetType(WIC.FoodInstruments.dsEBTMARCalculationMethod)), WIC.FoodInstruments.dsEBTMARCalculationMethod)
+            Call New WIC.FoodInstruments.EBTMARCalculationMethod(data).SaveMARCalculationMethod()
+            Return GetMARCalculationMethods(True)
         End Function
 
         Public Function GetBatchIssueDetailByFISet(ByVal FoodInstrumentSetId As Integer) As String
