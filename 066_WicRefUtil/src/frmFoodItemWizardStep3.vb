@@ -181,6 +181,9 @@ Public Class frmFoodItemWizardStep3
             End With
         End If
 
+        ' The grid is bound again to the rows read again (Mono's grid, bound through their clearing, took its new row for
+        ' an added one and showed none of them).
+        dgvPurchaseSizes.DataSource = Nothing
         mPurchaseSizes.Rows.Clear()
         If Not mFoodItemInfo.ItemPurchaseSizes Is Nothing Then
             For i As Integer = 0 To mFoodItemInfo.ItemPurchaseSizes.Count - 1
@@ -191,6 +194,7 @@ Public Class frmFoodItemWizardStep3
         End If
         ' Rows read from the item are Unchanged, so MoveFormDataToBO writes back only the edits.
         mPurchaseSizes.AcceptChanges()
+        dgvPurchaseSizes.DataSource = mPurchaseSizes
 
     End Sub
 

@@ -213,7 +213,10 @@ Friend Module SqlFunctions
     Public Class FnGetDate
         Inherits SqliteFunction
         Public Overrides Function Invoke(ByVal args() As Object) As Object
-            Return FormatDate(Date.Now)
+            ' At SQL Server's datetime precision (1/300 s), as the time is read back through TDS: a time kept by GETDATE()
+            ' and compared again with the value read (the UPC history's SavedDttm) is found.
+            Dim n As Date = Date.Now
+            Return FormatDate(n.Date.AddMilliseconds(Math.Round(Math.Round(n.TimeOfDay.TotalMilliseconds * 0.3) / 0.3)))
         End Function
     End Class
 

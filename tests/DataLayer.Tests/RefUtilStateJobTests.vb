@@ -1,0 +1,131 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports WIC.ServiceAgents
+
+''' <summary>The reference utility's state-office jobs (WicRefUtil, issues 54 and 50) through the web services.</summary>
+Public Class RefUtilStateJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    <Fact>
+    Public Sub APurchaseSizeOfStep3IsSavedAfterBackAndNext()
+        ' U1: a purchase size chosen in step 3's new row, Back, Next on step 2, Finish.
+        Using wizard As New WicRefUtil.frmFoodItemWizard(WIC.Windows.Common.FormModeTypeEnum.Add)
+            wizard.Show()
+            Dim info As New WIC.FoodInstruments.FoodItemInfo
+            With info.FoodItem
+                .BaseFoodCategoryId = "2" : .Description = "Cereal, back and next box" : .IsActive = True
+                .DistributionRuleCode = "1" : .UnitOfMeasure = "OZ" : .ContainerUnitOfMeasureQuantity = 16D
+            End With
+            CType(WizardStep(wizard, "frm1"), WicRefUtil.frmFoodItemWizardStep1).FoodItemInfo = info
+            wizard.Page = 2
+            wizard.Page = 3
+            Dim step3 As Form = WizardStep(wizard, "frm3")
+            Dim grid As DataGridView = CType(step3.Controls.Find("dgvPurchaseSizes", True).Single(), DataGridView)
+            grid.CurrentCell = grid("Distribution", grid.NewRowIndex)
+            grid.CurrentCell.Value = 202
+            grid.CurrentCell = grid("Quantity", 0)
+            grid.CurrentCell.Value = 12D
+            CType(step3.Controls.Find("btnBack", True).Single(), Button).PerformClick()
+            CType(WizardStep(wizard, "frm2").Controls.Find("btnNext", True).Single(), Button).PerformClick()
+            Assert.Equal({"202 12"}, grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("Distribution").Value & " " & CDec(r.Cells("Quantity").Value)))
+            CType(step3.Controls.Find("btnFinish", True).Single(), Button).PerformClick()
+        End Using
+        Assert.Equal("202 12", mServices.NewCentralHelper().ExecuteScalar("SELECT group_concat(DISTRIBUTIONITEMID || ' ' || QUANTITY) FROM ITEMPURCHASESIZE WHERE FOODITEMID = (SELECT FOODITEMID FROM FOODITEM WHERE DESCRIPTION = 'Cereal, back and next box')"))
+    End Sub
+
+    Private Shared Function WizardStep(wizard As WicRefUtil.frmFoodItemWizard, name As String) As Form
+        Return CType(wizard.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(wizard), Form)
+    End Function
+
+    <Fact>
+    Public Sub AUPCIsAddedWithThePriceTypeBenefitUnitAndStatusItsWindowOffers()
+        ' U1 UPC List > Add: the window requires a price type, a benefit unit and a product status from these lists.
+        Dim first As Func(Of WIC.LocalCache.Dictionary.DictionaryCategoryEnum, String) = Function(c) WIC.LocalCache.Dictionary.GetList(c, False, False).Cast(Of WIC.LocalCache.DictionaryListItem)().First().ExternalID
+        Dim upc As New WIC.FoodInstruments.UPC With {.UpcCd = "11110000774", .StateCd = "ZZ", .UpcDescription = "Lowfat milk, half gallon", .UnitOfMeasureCd = "GAL",
+            .IsAllowable = True, .StartDate = Today, .EndDate = Today.AddYears(1), .PriceType = first(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.EBTPriceType),
+            .BenefitUnit = first(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.EBTBenefitUnit), .ProductStatus = first(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.EBTProductStatus)}
+        Dim sent As String = Nothing
+        Call New Translator().toXML(upc, sent)
+        ServiceInstance.FoodInstrumentServices().SaveUPC(sent)
+        Assert.Equal("01 GAL A", mServices.NewCentralHelper().ExecuteScalar("SELECT PRICETYPE || ' ' || BENEFITUNIT || ' ' || PRODUCTSTATUS FROM EbtAuthorizedUpc WHERE UPCCD = '11110000774'"))
+    End Sub
+
+    <Fact>
+    Public Sub ALegalAndALocalMunicipalityAreSaved()
+        ' U3 Counties: a legal municipality at an altitude the window lists, and a local municipality in it.
+        Dim legal As New WIC.Utilities.LegalMunicipality With {.LegalMunicipalityId = "0007", .CountyCode = "001", .Name = "LAKESIDE", .MunicipalityFipscode = "00700",
+            .AltitudeId = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.Altitude, False, False).Cast(Of WIC.LocalCache.DictionaryListItem)().Last().ExternalID}
+        Dim sent As String = Nothing
+        Call New Translator().toXML(legal, sent)
+        ServiceInstance.SystemServices().SaveLegalMunicipality(sent)
+        Dim local As New WIC.Utilities.LocalMunicipality With {.LocalMunicipalityId = "0007", .LegalMunicipalityId = "0007", .CountyCode = "001", .Name = "LAKESIDE HEIGHTS"}
+        Call New Translator().toXML(local, sent)
+        ServiceInstance.SystemServices().SaveLocalMunicipality(sent)
+        Assert.Equal("4 LAKESIDE HEIGHTS", mServices.NewCentralHelper().ExecuteScalar("SELECT g.ALTITUDEID || ' ' || l.NAME FROM LEGALMUNICIPALITY g JOIN LOCALMUNICIPALITY l ON l.LEGALMUNICIPALITYID = g.LEGALMUNICIPALITYID WHERE g.LEGALMUNICIPALITYID = '0007'"))
+    End Sub
+
+    <Fact>
+    Public Sub TheOwnersAreListedWithTheirVendorsAndOneIsDeleted()
+        ' U5 Owners/Partners: the vendors' owners (v_Owner), and the delete the window's Delete sends.
+        Dim owners As WIC.Vendor.Owners = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetOwners(), GetType(WIC.Vendor.Owners)), WIC.Vendor.Owners)
+        Dim paul As WIC.Vendor.Owner = owners.Cast(Of WIC.Vendor.Owner)().Single(Function(o) o.VendorName = "Capital Pharmacy")
+        Assert.Equal("Paul Pharma", paul.FirstName & " " & paul.LastName)
+        ServiceInstance.VendorServices().DeleteOwner(paul.OwnerId)
+        owners = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetOwners(), GetType(WIC.Vendor.Owners)), WIC.Vendor.Owners)
+        Assert.DoesNotContain(owners.Cast(Of WIC.Vendor.Owner)(), Function(o) o.VendorName = "Capital Pharmacy")
+    End Sub
+
+    <Fact>
+    Public Sub ALogoAddedIsChangedUnderItsId()
+        ' U6 Images and Logos: a logo added, then saved again under its id (Close, Edit): no second row.
+        Dim id As String = Instance.VendorServicesAgent.SaveLogo(Nothing, "State seal", New Byte() {1, 2, 3}, New Byte() {9}, True, "tester")
+        Instance.VendorServicesAgent.SaveLogo(id, "State seal 2026", New Byte() {4, 5}, New Byte() {8}, True, "tester")
+        Assert.Equal("1 State seal 2026", mServices.NewCentralHelper().ExecuteScalar("SELECT COUNT(*) || ' ' || MAX(DESCRIPTION) FROM VENDORLOGO"))
+    End Sub
+
+    <Fact>
+    Public Sub AMARCalculationMethodChangedIsSaved()
+        ' V8 MAR Calculation Method: the cereal UPC's method changed (flag U) and saved, as the window sends the data set.
+        Dim methods As New WIC.FoodInstruments.dsEBTMARCalculationMethod
+        methods.ReadXml(New IO.StringReader(ServiceInstance.FoodInstrumentServices().GetMARCalculationMethods(True)))
+        Assert.Equal("1", methods.MostCommonCalculationMethod.FindByCatSubcat("02", "001").MARCalcMethod)
+        Dim cereal = methods.MARCalculationMethod.FindByUPCCD("11110000202")
+        cereal.MARCalcMethod = "3"
+        cereal.Flag = "U"
+        Dim saved As New WIC.FoodInstruments.dsEBTMARCalculationMethod
+        saved.ReadXml(New IO.StringReader(ServiceInstance.FoodInstrumentServices().SaveMARCalculationMethods(WIC.Common.Utilities.FromObjectToXML(methods))))
+        Assert.Equal("3", saved.MARCalculationMethod.FindByUPCCD("11110000202").MARCalcMethod)
+        Assert.Equal("3", mServices.NewCentralHelper().ExecuteScalar("SELECT MARCALCMETHOD FROM EbtAuthorizedUpc WHERE UPCCD = '11110000202'"))
+    End Sub
+
+    <Fact>
+    Public Sub TheUPCFilesAreExportedSentAndThePreviousVersionRestored()
+        ' U1 UPC List: Export (the file's records), Send UPC File to EBT System (both files sent), Import replacing the UPCs,
+        ' then Restore Previous UPC Version.
+        Dim export As New WIC.FoodInstruments.dsNationalUPCFile
+        export.ReadXml(New IO.StringReader(ServiceInstance.FoodInstrumentServices().LoadNationalUPCFile()))
+        Dim milk As WIC.FoodInstruments.dsNationalUPCFile.UPCFileExportRow = export.UPCFileExport.Single(Function(r) r.UPC_PLU = "11110000201")
+        Assert.Equal("Milk 349 20240101", milk.CategoryDescription & " " & milk.ItemPrice & " " & milk.EffectiveDate)
+        For Each sent As String In {ServiceInstance.FoodInstrumentServices().TransmitCatSubcatFile(), ServiceInstance.FoodInstrumentServices().TransmitAPLFile()}
+            Dim outcome As New Ralrivel.PrineTix.dsQUALATIATransactionOutcome
+            outcome.ReadXml(New IO.StringReader(sent))
+            Assert.False(New Ralrivel.PrineTix.QUALATIATransactionOutcome(outcome).HasErrors)
+        Next
+
+        Dim path As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(path, "D10000010100000011110000301" & "Greek yogurt, 32 oz".PadRight(50) & "02" & "Cereal".PadRight(50) & "001" & "Whole grain cereal".PadRight(50) & "OZ".PadRight(10) & "0320003200" & "Ounce".PadRight(50) & "00045901" & "".PadRight(15) & "2026010120991231111N")
+        Dim replacement As WIC.FoodInstruments.dsNationalUPCFile = CType(GetType(WicRefUtil.frmUPCImport).GetMethod("ReadNationalUPCFile", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {path}), WIC.FoodInstruments.dsNationalUPCFile)
+        ServiceInstance.FoodInstrumentServices().SaveNationalUPCFile(replacement.GetXml(), False)
+        Dim versions As DataSet = ServiceInstance.FoodInstrumentServices().GetEbtAuthorizedUpcHistoryDates()
+        ServiceInstance.FoodInstrumentServices().RestoreNationalUPCFile(CDate(versions.Tables(0).Rows(0)(0)))
+        Assert.Equal(#1/1/2050#, CDate(mServices.NewCentralHelper().ExecuteScalar("SELECT ENDDATE FROM EbtAuthorizedUpc WHERE UPCCD = '11110000201'")))
+    End Sub
+
+End Class
