@@ -61,6 +61,8 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices.GetPreviousNutritionAssessmentAnswers", "GetPreviousAnswers"},
             {"SystemService.IsClinicsUsedByAnotherUser", "IsClinicUsedByAnotherUser"},
             {"SystemService.RecordStaffActivity", "RecordStaffTask"},
+            {"SystemService.SaveLegalMunicipality", "SaveLegalMuncipality"},
+            {"SystemService.SaveLocalMunicipality", "SaveLocalMuncipality"},
             {"CalendarServices.IsApptScheduledForDuration", "AppointmentsScheduledForResourceDateTimeDuration"},
             {"CalendarServices.MarkEnrollmentKept", "MarkClassEnrollmentKept"},
             {"DirectDistributionServices.SaveGroceryListTrans", "SaveDirectDistTrans"},
@@ -73,7 +75,8 @@ Namespace Global.WicServicesStandIn
             {"VendorServices.SaveClaim", "SaveVendorClaim"},
             {"VendorServices.SaveRecission", "SaveRescission"},
             {"SystemService.SaveAddressRecord", "SaveAddress"},
-            {"SystemService.SaveAddressCrossRefRecord", "SaveAddressCrossRef"}
+            {"SystemService.SaveAddressCrossRefRecord", "SaveAddressCrossRef"},
+            {"VendorServices.DeleteOwner", "DeletePartnershipOwner"}
         }
 
         ''' <summary>The client proxies' operations by service and operation name: what the client sends and reads.</summary>

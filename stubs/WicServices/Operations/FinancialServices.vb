@@ -8,7 +8,7 @@
 ' expenditures of a month (049 FoodObligationsExpenditures); the obligation value of the fiscal year's outstanding
 ' instruments (049 ObligationValueForOutstandingFIsIssued) and the close-out summary of a month (049 WICCloseoutSummary);
 ' the state office's Agency Check Audit Report (062 frmAgencyDateRangeWithExcelReportDialog), which nothing in the tree
-' fills: the agency's instruments issued in a range and their participants, into 049 dsAgencyVoucherAudit.
+' fills: the agency's instruments issued in a range and their participants, into 049 dsAgencyVoucherAudit;
 ' the food instruments rejected for payment in a month (the rejections the bank paid file saves, 041 ProcessBankingFile),
 ' as the report's typed data set (049 dsFIRejectedForPayment) holds them.
 

@@ -9,8 +9,7 @@
 ' processor by 055's ParticipantManager and answered as the reply's data set XML, which the sender reads; the Enrollees by
 ' County/Municipality report (062 frmEnrolleesbyCounty) over 055 EnrolleesByCountyMunicipality and the BMI report (062
 ' frmStateOfficeReportList) over 055 WeightStatusBMIReport; the folder's certification history and a certification's
-' details (062 ctlCertificationHistory, frmCertificationDetails) over 055 CertificationHistory.
-' frmStateOfficeReportList) over 055 WeightStatusBMIReport; the household of an EBT card (030 search by card number) as the
+' details (062 ctlCertificationHistory, frmCertificationDetails) over 055 CertificationHistory; the household of an EBT card (030 search by card number) as the
 ' processor answers 055 EBTHouseholdIDRecord's card recipient inquiry, as the record's data set XML the list reads; the
 ' food instrument item details of an EBT benefit message (CheckProcess.SendEBTVoid, 062's food adjustment wizard), saved
 ' by 055 EBTBenefitMessage (to the pending table when the message failed); the household-change proxies (062
