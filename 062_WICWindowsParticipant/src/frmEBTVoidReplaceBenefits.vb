@@ -115,7 +115,7 @@ Public Class frmEBTVoidReplaceBenefits
 
         ' Sorting happens after all rows and cardholder marks are in place. Row indexes used while
         ' building the grid do not survive the sort.
-        dgvHouseholdMembers.Sort(dgvHouseholdMembers.Columns("StateWicID"), System.ComponentModel.ListSortDirection.Ascending)
+        dgvHouseholdMembers.Sort(dgvHouseholdMembers.Columns("StateWicId"), System.ComponentModel.ListSortDirection.Ascending)
     End Sub
 
     Private Sub AddProxyToGrid(ByVal firstName As String, ByVal lastName As String, ByVal middleInitial As String, _
