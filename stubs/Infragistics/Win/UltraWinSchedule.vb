@@ -711,11 +711,11 @@ Namespace Infragistics.Win.UltraWinSchedule
             End Set
         End Property
 
-        ''' <summary>The date as shown, "" when empty; setting "" empties the box.</summary>
+        ''' <summary>The date as shown, "" when empty (a Value the box cannot show is given in Format); setting "" empties the box.</summary>
         Public Overrides Property Text() As String
             Get
                 If mTyped IsNot Nothing Then Return mTyped
-                If mIsNull Then Return ""
+                If mIsNull Then Return If(mOutside.HasValue, mOutside.Value.ToString(mFormat), "")
                 Return MyBase.Value.ToString(mFormat)
             End Get
             Set(ByVal v As String)
