@@ -5473,21 +5473,6 @@ CREATE TABLE V_MANUFACTURERBRANDTYPE (
     PRIMARY KEY (MANUFACTURERBRANDTYPEID)
 );
 
--- V_ORDERITEM_DETAILS (a view in the product; a table here): WIC/Inventory/Mapping/OrderItemReportListItemMapping.vb
-CREATE TABLE V_ORDERITEM_DETAILS (
-    OrderNumber int NULL,
-    OrderPackagingQty int NULL,
-    LineItemQtyOrdered int NULL,
-    EstimatedCostEach int NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUseCode varchar(1) NULL,
-    SubClassUseDescription varchar(135) NULL,
-    SubClassUseType varchar(1) NULL,
-    SubClassTypeDescription varchar(135) NULL
-);
-
 -- ======== 055_WICParticipant
 
 -- ADJUNCTIVEINCOMEELIGIBILITY: Mapping/AdjunctiveIncomeEligibilityMapping.vb
@@ -12115,6 +12100,25 @@ LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERB
 LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
 LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE
 LEFT JOIN REFERENCEDICTIONARY ds ON ds.CATEGORY = 'INVITEMSTATUS' AND ds.EXTERNALID = it.STATUS;
+
+-- V_ORDERITEM_DETAILS as the view it is in the product (it was an empty table): 051
+-- WIC/Inventory/Mapping/OrderItemReportListItemMapping.vb (InventoryManager's order form data by OrderNumber: 025 Manage
+-- Orders > Print Order, the order form's lines). Each item of an order (ORDERITEM) with its packaging's quantity
+-- (ORDERPACKAGING), the quantity ordered and estimated cost of each, its product's manufacturer, brand and type, and its
+-- sub class use and type with their dictionary descriptions (INVPDCTSUBCLASSUSE, INVPDCTSUBCLASSTYPE).
+CREATE VIEW V_ORDERITEM_DETAILS AS
+SELECT oi.ORDERREQUESTID AS OrderNumber, op.PACKAGEQUANTITY AS OrderPackagingQty, oi.QUANTITY AS LineItemQtyOrdered,
+       oi.ESTIMATEDCOSTEACH AS EstimatedCostEach, m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.SUBCLASSUSE AS SubClassUseCode, su.DESCRIPTION AS SubClassUseDescription, p.SUBCLASSTYPE AS SubClassUseType,
+       st.DESCRIPTION AS SubClassTypeDescription
+FROM ORDERITEM oi
+LEFT JOIN ORDERPACKAGING op ON op.PRODUCTID = oi.PRODUCTID AND op.PACKAGING = oi.PACKAGING
+LEFT JOIN PRODUCT p ON p.PRODUCTID = oi.PRODUCTID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
 
 -- V_XFER_HISTORY as the view it is in the product (it replaces the empty table above, which no transfer filled):
 -- 030 frmXferHistory → ParticipantSearch.GetXferHistory (Mapping/XferHistoryListItemMapping.vb). One row a

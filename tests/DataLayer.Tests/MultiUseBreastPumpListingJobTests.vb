@@ -1,11 +1,15 @@
 ''' <summary>
 ''' Issue 51: ParticipantList (state office) > Activities > Manage Inventory > Breastfeeding Inventory Reports > Multiple-use
-''' Breast Pump Detail Listing (025 frmBreastfeedingInventoryReports, 051 InventoryManager).
+''' Breast Pump Detail Listing (025 frmBreastfeedingInventoryReports) and Manage Orders > Print Order (025 frmManageOrders),
+''' through 051 InventoryManager.
 ''' </summary>
 Public Class MultiUseBreastPumpListingJobTests
     Implements IClassFixture(Of StandInServer)
 
+    Private ReadOnly mServer As StandInServer
+
     Public Sub New(server As StandInServer)
+        mServer = server
         server.UseAsLocalDatabase()
     End Sub
 
@@ -16,6 +20,20 @@ Public Class MultiUseBreastPumpListingJobTests
 
         Dim listed = items.Cast(Of WIC.Inventory.MultiuseBreastpumpDetailListItem)().Select(Function(i) i.BreastPumpId & " " & i.ServiceSiteName & " " & i.InventoryStatus).OrderBy(Function(s) s).ToArray()
         Assert.Equal({"AM1001 Central Clinic Consigned", "AM1002 Central Clinic Consigned"}, listed)
+    End Sub
+
+    ''' <summary>The order form holds each line of the order: two pumps of the order's packaging at their estimated cost.</summary>
+    <Fact>
+    Public Sub TheOrderFormHoldsEachLineOfTheOrder()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO ORDERREQUEST (ORDERREQUESTID, EXTERNALVENDORID, ORDERDATE, STATUS) VALUES (5301, 1, '2026-12-16', '1')")
+        helper.ExecuteNonQuery("INSERT INTO ORDERPACKAGING (PRODUCTID, PACKAGING, PACKAGEQUANTITY, ESTIMATEDPRICE) VALUES (901, 'CA', 1, 150), (902, 'CA', 5, 40)")
+        helper.ExecuteNonQuery("INSERT INTO ORDERITEM (ORDERREQUESTID, ORDERITEMID, PRODUCTID, PACKAGING, QUANTITY, ESTIMATEDCOSTEACH, ESTIMATEDCOST, STATUS) VALUES (5301, 1, 901, 'CA', 2, 150, 300, '1'), (5301, 2, 902, 'CA', 3, 40, 120, '1')")
+
+        Dim lines = New WIC.Inventory.InventoryManager().GetOrderFormInfo(5301).OrderItemReportListItems
+
+        Dim listed = lines.Cast(Of WIC.Inventory.OrderItemReportListItem)().Select(Function(l) l.BrandType & " " & l.LineItemQtyOrdered & "x" & l.OrderPackagingQty & " @" & l.EstimatedCostEach).OrderBy(Function(x) x).ToArray()
+        Assert.Equal({"Collection Kit 3x5 @40", "Double Pump 2x1 @150"}, listed)
     End Sub
 
 End Class
