@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Issue 51: ParticipantList (state office) > Activities > Manage Inventory > Breastfeeding Inventory Reports > Multiple-use
-''' Breast Pump Detail Listing (025 frmBreastfeedingInventoryReports) and Manage Orders > Print Order (025 frmManageOrders),
+''' Breast Pump Detail Listing and Breast Pumps Pending Receipt (025 frmBreastfeedingInventoryReports) and Manage Orders > Print Order (025 frmManageOrders),
 ''' through 051 InventoryManager.
 ''' </summary>
 Public Class MultiUseBreastPumpListingJobTests
@@ -34,6 +34,19 @@ Public Class MultiUseBreastPumpListingJobTests
 
         Dim listed = lines.Cast(Of WIC.Inventory.OrderItemReportListItem)().Select(Function(l) l.BrandType & " " & l.LineItemQtyOrdered & "x" & l.OrderPackagingQty & " @" & l.EstimatedCostEach).OrderBy(Function(x) x).ToArray()
         Assert.Equal({"Collection Kit 3x5 @40", "Double Pump 2x1 @150"}, listed)
+    End Sub
+
+    ''' <summary>Pending receipts list the multi-user pumps of an order not yet all received; an order received in full is not listed.</summary>
+    <Fact>
+    Public Sub PendingReceiptsListTheOrderedPumpsNotYetReceived()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO ORDERREQUEST (ORDERREQUESTID, EXTERNALVENDORID, ORDERDATE, STATUS) VALUES (5311, 1, '2026-12-16', '1'), (5312, 1, '2026-12-16', '1')")
+        helper.ExecuteNonQuery("INSERT INTO ORDERITEM (ORDERREQUESTID, ORDERITEMID, PRODUCTID, PACKAGING, QUANTITY, ESTIMATEDCOSTEACH, STATUS) VALUES (5311, 1, 901, 'CA', 4, 150, '1'), (5312, 1, 901, 'CA', 1, 150, '1')")
+        helper.ExecuteNonQuery("INSERT INTO ORDERITEMRECEIVED (ORDERITEMRECEIVEDID, ORDERREQUESTID, ORDERITEMID, QUANTITY, RECEIVEDDATE) VALUES (5311, 5311, 1, 1, '2026-12-16'), (5312, 5312, 1, 1, '2026-12-16')")
+
+        Dim pending = New WIC.Inventory.InventoryManager().GetBreastPumpPendingReceiptsListItems("M")
+
+        Assert.Equal({"5311: 1 of 4"}, pending.Cast(Of WIC.Inventory.BreastPumpPendingReceiptsListItem)().Where(Function(p) p.OrderNumber > 5310).Select(Function(p) p.OrderNumber & ": " & p.LineItemQtyReceived & " of " & p.LineItemQtyOrdered).ToArray())
     End Sub
 
 End Class
