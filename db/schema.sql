@@ -5621,22 +5621,6 @@ CREATE TABLE V_BF_INVENTORY_DETAIL_REPORTLISTITEMS (
     ServiceSiteName varchar(255) NULL
 );
 
--- V_BREASTPUMP_PENDING_RECEIPTS (a view in the product; a table here): WIC/Inventory/Mapping/BreastPumpPendingReceiptsListItemMapping.vb
-CREATE TABLE V_BREASTPUMP_PENDING_RECEIPTS (
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUseCode varchar(1) NULL,
-    SubClassUseType varchar(1) NULL,
-    SubClassUseDescription varchar(135) NULL,
-    SubClassTypeDescription varchar(135) NULL,
-    ORDERNUMBER int NULL,
-    ORDERDATE datetime NULL,
-    ORDERPACKAGINGQTY int NULL,
-    LINEITEMQTYORDERED int NULL,
-    LINEITEMQTYRECEIVED int NULL
-);
-
 -- V_MANUFACTURERBRAND (a view in the product; a table here): WIC/Inventory/Mapping/ManufacturerBrandListItemMapping.vb
 CREATE TABLE V_MANUFACTURERBRAND (
     MANUFACTURERBRANDID int NOT NULL,
@@ -5653,21 +5637,6 @@ CREATE TABLE V_MANUFACTURERBRANDTYPE (
     TypeDescription varchar(30) NULL,
     BrandName varchar(30) NULL,
     PRIMARY KEY (MANUFACTURERBRANDTYPEID)
-);
-
--- V_ORDERITEM_DETAILS (a view in the product; a table here): WIC/Inventory/Mapping/OrderItemReportListItemMapping.vb
-CREATE TABLE V_ORDERITEM_DETAILS (
-    OrderNumber int NULL,
-    OrderPackagingQty int NULL,
-    LineItemQtyOrdered int NULL,
-    EstimatedCostEach int NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUseCode varchar(1) NULL,
-    SubClassUseDescription varchar(135) NULL,
-    SubClassUseType varchar(1) NULL,
-    SubClassTypeDescription varchar(135) NULL
 );
 
 -- ======== 055_WICParticipant
@@ -12318,6 +12287,48 @@ LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERB
 LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
 LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE
 LEFT JOIN REFERENCEDICTIONARY ds ON ds.CATEGORY = 'INVITEMSTATUS' AND ds.EXTERNALID = it.STATUS;
+
+-- V_ORDERITEM_DETAILS as the view it is in the product (it was an empty table): 051
+-- WIC/Inventory/Mapping/OrderItemReportListItemMapping.vb (InventoryManager's order form data by OrderNumber: 025 Manage
+-- Orders > Print Order, the order form's lines). Each item of an order (ORDERITEM) with its packaging's quantity
+-- (ORDERPACKAGING), the quantity ordered and estimated cost of each, its product's manufacturer, brand and type, and its
+-- sub class use and type with their dictionary descriptions (INVPDCTSUBCLASSUSE, INVPDCTSUBCLASSTYPE).
+CREATE VIEW V_ORDERITEM_DETAILS AS
+SELECT oi.ORDERREQUESTID AS OrderNumber, op.PACKAGEQUANTITY AS OrderPackagingQty, oi.QUANTITY AS LineItemQtyOrdered,
+       oi.ESTIMATEDCOSTEACH AS EstimatedCostEach, m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.SUBCLASSUSE AS SubClassUseCode, su.DESCRIPTION AS SubClassUseDescription, p.SUBCLASSTYPE AS SubClassUseType,
+       st.DESCRIPTION AS SubClassTypeDescription
+FROM ORDERITEM oi
+LEFT JOIN ORDERPACKAGING op ON op.PRODUCTID = oi.PRODUCTID AND op.PACKAGING = oi.PACKAGING
+LEFT JOIN PRODUCT p ON p.PRODUCTID = oi.PRODUCTID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
+
+-- V_BREASTPUMP_PENDING_RECEIPTS as the view it is in the product (it was an empty table): 051
+-- WIC/Inventory/Mapping/BreastPumpPendingReceiptsListItemMapping.vb (InventoryManager.GetBreastPumpPendingReceiptsListItems
+-- by SubClassUseCode: 025 Breastfeeding Inventory Reports > Multiple-use / Single-use Breast Pumps Pending Receipt). Each
+-- item of a breast pump (PRODUCT sub class P) on an order not cancelled (ORDERREQUEST) of which fewer packages were
+-- received (ORDERITEMRECEIVED, as frmMarkItemRecieved counts them) than ordered, with its packaging's quantity
+-- (ORDERPACKAGING), its product's names and its sub class use and type with their dictionary descriptions.
+CREATE VIEW V_BREASTPUMP_PENDING_RECEIPTS AS
+SELECT m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType, p.SUBCLASSUSE AS SubClassUseCode,
+       p.SUBCLASSTYPE AS SubClassUseType, su.DESCRIPTION AS SubClassUseDescription, st.DESCRIPTION AS SubClassTypeDescription,
+       o.ORDERREQUESTID AS ORDERNUMBER, o.ORDERDATE AS ORDERDATE, op.PACKAGEQUANTITY AS ORDERPACKAGINGQTY,
+       oi.QUANTITY AS LINEITEMQTYORDERED,
+       (SELECT IFNULL(SUM(r.QUANTITY), 0) FROM ORDERITEMRECEIVED r WHERE r.ORDERREQUESTID = oi.ORDERREQUESTID AND r.ORDERITEMID = oi.ORDERITEMID) AS LINEITEMQTYRECEIVED
+FROM ORDERITEM oi
+JOIN ORDERREQUEST o ON o.ORDERREQUESTID = oi.ORDERREQUESTID AND o.CANCELDATE IS NULL
+JOIN PRODUCT p ON p.PRODUCTID = oi.PRODUCTID AND p.SUBCLASS = 'P'
+LEFT JOIN ORDERPACKAGING op ON op.PRODUCTID = oi.PRODUCTID AND op.PACKAGING = oi.PACKAGING
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE
+WHERE (SELECT IFNULL(SUM(r.QUANTITY), 0) FROM ORDERITEMRECEIVED r WHERE r.ORDERREQUESTID = oi.ORDERREQUESTID AND r.ORDERITEMID = oi.ORDERITEMID) < oi.QUANTITY;
 
 -- V_XFER_HISTORY as the view it is in the product (it replaces the empty table above, which no transfer filled):
 -- 030 frmXferHistory → ParticipantSearch.GetXferHistory (Mapping/XferHistoryListItemMapping.vb). One row a
