@@ -82,7 +82,7 @@ Public Class FinancialReportsDialogJobTests
         Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(ServiceInstance.FinancialServices().GetFIRejectedForPaymentReportData(WIC.Common.InvokedFromTypeEnum.UserInterface, month.ToString("yyyyMM"), "State WIC Office"), CType(data, Object))
 
         Dim row As DataRow = data.GetReportData().Tables("FoodInstrument").Rows.Cast(Of DataRow)().Single()
-        Assert.Equal("60000013 011 W0000101 Missing signature", String.Join(" ", row("SerialNo"), row("ServiceSiteId"), row("StateWicId"), row("RejectedReason")))
+        Assert.Equal("60000013 011 00000101 Missing signature", String.Join(" ", row("SerialNo"), row("ServiceSiteId"), row("StateWicId"), row("RejectedReason")))
     End Sub
 
     ''' <summary>Fm4 Obligation Value for Outstanding FIs Issued: the report the data names is a definition in Reports/.</summary>

@@ -22,7 +22,7 @@ Public Class ClinicProgramReportTests
         items.Rows.Add("Milk, 1 gallon", "4", "50000001")
         items.Rows.Add("Cereal, 12 oz box", "2", "50000001")
         Dim parameters() As ReportParameter = {New ReportParameter("memberName", "Rivera, Ana M."), New ReportParameter("printDate", "12/16/2026"),
-                                               New ReportParameter("stateWicId", "W0000101"), New ReportParameter("reportHeading", "Test State WIC Program")}
+                                               New ReportParameter("stateWicId", "00000101"), New ReportParameter("reportHeading", "Test State WIC Program")}
         Dim output As String = Path.Combine(Path.GetTempPath(), "wic-foodlist-" & Guid.NewGuid().ToString("N") & ".pdf")
 
         Call New ReportEngine().CreateReport(parameters, Shipped("rptFoodList.rpt"), data, New PDFOutputSettings(output))
