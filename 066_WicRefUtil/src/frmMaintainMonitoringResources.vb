@@ -383,13 +383,13 @@ Public Class frmMaintainMonitoringResources
             If (TypeOf sender Is DataGridView) Then
                 If e.RowIndex >= 0 Then
                     If e.ColumnIndex >= 0 Then
-                        Dim oColumn As DataGridViewColumn = sender.Columns(e.ColumnIndex)
+                        Dim oColumn As DataGridViewColumn = CType(sender, DataGridView).Columns(e.ColumnIndex)
                         ' Grid column names are matched in upper case. The designer column
                         ' constants are already upper case, and the data column constants are
                         ' upper-cased where they are compared.
                         Select Case oColumn.Name.ToUpper
                             Case dgvCols.DeleteEditColumn
-                                DeleteRow(sender.Rows(e.RowIndex))
+                                DeleteRow(CType(sender, DataGridView).Rows(e.RowIndex))
                             Case dgvCols.IsActiveEditColumn
                                 ' The check repeats the read-only column so non-admins get a
                                 ' message instead of a silent click.
