@@ -88,4 +88,20 @@ Public Class StateOfficeReportListJobTests
         Assert.Equal({"ZZZ:C:3:2"}, enrollment.Select(Function(r) r("AgencyId") & ":" & r("WicStatus") & ":" & r("Priority") & ":" & r(month & "Cnt")))
     End Sub
 
+    ''' <summary>
+    ''' EBT Issuance Reconciliation: the benefit items this system issued in the period, by household, category and
+    ''' subcategory, read into the window's data set; the EBT processor has no record of them, a discrepancy.
+    ''' </summary>
+    <Fact>
+    Public Sub EbtReconciliationListsTheIssuedItemsTheProcessorLacks()
+        Exec("INSERT INTO HOUSEHOLD (HOUSEHOLDID) VALUES ('R0000001')")
+        Exec("INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, WICSTATUS) VALUES ('R0000011', 'R0000001', '010', '012', 'C')")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE) VALUES (9951, 'R0000011', '010', '012', '{0:yyyy-MM-dd}')", Today)
+        Exec("INSERT INTO FOODINSTRUMENTITEMDETAIL (DETAILITEMID, FOODINSTRUMENTID, FOODCATEGORYCD, FOODSUBCATEGORYCD, DISTRIBUTIONITEMID, ITEMQUANTITY, TRANSACTIONTYPEID, CREATEDTTM, HOUSEHOLDCHANGEEBTID, FOODINSTRUMENTSETID) VALUES (9951, 9951, '02', '00', 203, 3, '1', '{0:yyyy-MM-dd} 09:00:00', 0, 9951)", Today)
+        Dim data As New WIC.FoodInstruments.dsEBTReconciliation()
+        data.ReadXml(New IO.StringReader(ServiceInstance.FoodInstrumentServices().GetEBTReconciliationData(Today, Today.AddDays(1).AddMilliseconds(-1))))
+        Assert.Equal({"R0000001:02:00:3"}, data.SpiritRecords.Select(Function(r) r.HouseHoldID & ":" & r.Category & ":" & r.SubCategory & ":" & CDec(r.Quantity).ToString("0")))
+        Assert.Single(data.ReconciliationErrors)
+    End Sub
+
 End Class
