@@ -2378,5 +2378,12 @@ INSERT INTO CommunicationTemplate (CommunicationTemplateID, CommunicationSenderI
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('CommunicationSender', 1);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('CommunicationTemplate', 2);
 
+-- A compliance investigation's closing status and the organizations it may be referred to (064 frmCompleteComplianceBuy,
+-- Compliance Investigation Completed: VendorInvestigation.InvestigationStatus, VendorInvestigationReferrals.ReferredTo).
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('VNDCOMPINVESTSTATUS', '1', 'Closed - violations found', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('VNDCOMPINVESTSTATUS', '2', 'Closed - no violations', 2, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('VNDREFERTOOTHERORG', '1', 'State police', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('VNDREFERTOOTHERORG', '2', 'Office of Inspector General', 2, 'Y', 'Y', 'N');
+
 -- REFERENCETABLECATALOG: the catalogued tables stand as shipped; loading their rows above marked them changed (schema.sql).
 UPDATE REFERENCETABLECATALOG SET MODIFYDTTM = '2024-01-01';
