@@ -331,7 +331,7 @@ Public Class frmCaptureVendorManagerSignature
             End Try
 
             ' If user signature has changed, then save.
-            If Not Me.NewSignature.Equals(Me.OldSignature) Then
+            If Not Object.Equals(Me.NewSignature, Me.OldSignature) Then
                 Try
                     Cursor = Cursors.WaitCursor
                     If mSignature Is Nothing Then
