@@ -399,7 +399,7 @@ Public Class frmCaptureVendorManagerSignature
                 Case Screen.ButtonTypeEnum.Accept
                     ' Cloned because ResetDevice hands the image to NewSignature, which disposes
                     ' it on the next assignment.
-                    ResetDevice(CType(Me.mSDC.SignatureImage.Clone, Drawing.Image))
+                    ResetDevice(CType(Me.mSDC.SignatureImage?.Clone, Drawing.Image))
                     btnSave.Enabled = True
                 Case Screen.ButtonTypeEnum.Cancel
                     MsgBox("The action was cancelled from the signature pad.", MsgBoxStyle.Information, Me.Text)
