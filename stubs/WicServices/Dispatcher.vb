@@ -76,7 +76,8 @@ Namespace Global.WicServicesStandIn
             {"VendorServices.SaveRecission", "SaveRescission"},
             {"SystemService.SaveAddressRecord", "SaveAddress"},
             {"SystemService.SaveAddressCrossRefRecord", "SaveAddressCrossRef"},
-            {"VendorServices.DeleteOwner", "DeletePartnershipOwner"}
+            {"VendorServices.DeleteOwner", "DeletePartnershipOwner"},
+            {"VendorServices.SubmitEmailJob", "SendEmail"}
         }
 
         ''' <summary>The client proxies' operations by service and operation name: what the client sends and reads.</summary>
