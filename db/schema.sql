@@ -12033,6 +12033,25 @@ WHERE MONTH(c.CERTEFFECTIVEDATE) = ''{Month}'' AND YEAR(c.CERTEFFECTIVEDATE) = '
 GROUP BY MEMBER.AGENCYID, a.NAME, MEMBER.SERVICESITEID, s.SERVICESITENAME
 ORDER BY MEMBER.AGENCYID, MEMBER.SERVICESITEID' AS SQLTEXT2;
 
+-- V_Upcoming_HighRisk_Appointments (043 CalendarManager.GetUpcomingHighRiskAppointments: the clinic's Upcoming High Risk
+-- Appointments report, 005 frmReportDialog; the caller filters by agency, clinic, date range and resource): each
+-- appointment of a member whose current certification is high risk (the certification flagged, or a high-risk risk
+-- factor assigned to it), with the clinic, the resource and the household's telephone and interpreter flag.
+CREATE VIEW V_Upcoming_HighRisk_Appointments AS
+SELECT p.AGENCYID AS AgencyId, p.SERVICESITEID AS ServiceSiteID, s.SERVICESITENAME AS ServiceSiteName,
+       RTRIM(COALESCE(m.LASTNAME, '')) || ', ' || COALESCE(m.FIRSTNAME, '') AS MemberName,
+       p.APPOINTMENTDATE AS AppointmentDate, p.APPOINTMENTTIME AS Appointmenttime,
+       p.APPOINTMENTRESOURCEID AS AppointmentResourceID, r.NAME AS ResourceName, p.STATEWICID AS StateWicID,
+       p.HOUSEHOLDID AS HouseholdId, 'Y' AS HighRisk, COALESCE(h.INTERPRETERNEEDED, 'N') AS InterpreterNeeded,
+       h.TELEPHONE1 AS Telephone1, p.APPOINTMENTTYPEID AS AppointmentTypeID
+FROM APPOINTMENT p
+JOIN MEMBER m ON m.STATEWICID = p.STATEWICID
+JOIN CERTCONTACT c ON c.CERTIFICATIONID = m.CERTIFICATIONID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = p.AGENCYID AND s.SERVICESITEID = p.SERVICESITEID
+LEFT JOIN APPOINTMENTRESOURCE r ON r.APPOINTMENTRESOURCEID = p.APPOINTMENTRESOURCEID
+WHERE c.HIGHRISK = 'Y' OR EXISTS (SELECT 1 FROM RISKFACTOR rf WHERE rf.CERTIFICATIONID = c.CERTIFICATIONID AND rf.HIGHRISK = 'Y');
+
 -- ======== ParticipantFolder issuing food benefits (F5: 009 frmChecksIssuance / CheckProcess)
 -- V_OUTSTANDINGSETS: 050 Mapping/FoodInstrumentSetListItemMapping.vb and FoodInstrumetSetListItemMapping.vb
 -- (FoodInstrumentsManager.GetOutStandingSets, which issuing benefits, 009 CheckProcess.addItemsToHHIssuedFiSetListItems,
