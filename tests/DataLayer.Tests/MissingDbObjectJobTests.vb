@@ -37,3 +37,59 @@ Public Class UpcomingHighRiskAppointmentJobTests
     End Sub
 
 End Class
+
+''' <summary>
+''' VF2 vendor events through VendorFolder's online agents: the monitoring on-site warning letter's sanction-point total
+''' (064 LetterMailMergeGenerator) and an event's reassignment to another vendor (064 frmReassignment: search by vendor
+''' or stamp number, then reassign).
+''' </summary>
+Public Class VendorEventObjectJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    <Fact>
+    Public Sub TheWarningLetterCountsTheVendorsSanctionPointsInForce()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('551', 'Sanction Grocery', '5501', '3')")
+        central.ExecuteNonQuery(String.Format("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE, SANCTIONPOINTS, APPLYUPTO) VALUES (5501, '551', '{0:yyyy-MM-dd}', 1, 10, '{1:yyyy-MM-dd}')", Today.AddMonths(-2), Today.AddYears(1)))
+        central.ExecuteNonQuery(String.Format("INSERT INTO FOLLOWUPACTIVITY (FOLLOWUPACTIVITYID, VENDORID, STARTDATE, TYPE, SANCTIONPOINTS, APPLYUPTO) VALUES (5502, '551', '{0:yyyy-MM-dd}', 1, 5, NULL)", Today.AddMonths(-1)))
+        central.ExecuteNonQuery(String.Format("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE, SANCTIONPOINTS, APPLYUPTO) VALUES (5503, '551', '{0:yyyy-MM-dd}', 1, 7, '{1:yyyy-MM-dd}')", Today.AddYears(-3), Today.AddYears(-1)))
+
+        Assert.Equal(15, Instance.VendorServicesAgent().GetSanctionPointTotal(CType("551", Integer), DateTime.Today))
+    End Sub
+
+    <Fact>
+    Public Sub AnEventFoundByStampNumberIsReassignedWithItsFollowups()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('561', 'Old Grocery', '5601', '3')")
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('562', 'New Grocery', '5602', '3')")
+        central.ExecuteNonQuery("INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode) VALUES (5602, '9 Oak St', 'Springfield', 'ZZ', '12345')")
+        central.ExecuteNonQuery("INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (5602, 'VENDOR', '562', 5602, 'Phys', 'Y')")
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (5611, '561', '2026-03-01', 1)")
+        central.ExecuteNonQuery("INSERT INTO FOLLOWUPACTIVITY (FOLLOWUPACTIVITYID, VENDORID, STARTDATE, TYPE) VALUES (5612, '561', '2026-03-02', 2)")
+        central.ExecuteNonQuery("INSERT INTO FOLLOWUPACTIVITY (FOLLOWUPACTIVITYID, VENDORID, STARTDATE, TYPE) VALUES (5613, '561', '2026-03-03', 2)")
+        central.ExecuteNonQuery("INSERT INTO EVENTRELATIONSHIP (EVENTID, FOLLOWUPACTIVITYID) VALUES (5611, 5612)")
+        central.ExecuteNonQuery("INSERT INTO FOLLOWUPRELATIONSHIP (PARENTFOLLOWUPACTIVITYID, CHILDFOLLOWUPACTIVITYID) VALUES (5612, 5613)")
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (5621, '562', '2026-03-05', 1)")
+        central.ExecuteNonQuery("INSERT INTO FOLLOWUPACTIVITY (FOLLOWUPACTIVITYID, VENDORID, STARTDATE, TYPE) VALUES (5614, '561', '2026-03-04', 2)")
+        central.ExecuteNonQuery("INSERT INTO EVENTRELATIONSHIP (EVENTID, FOLLOWUPACTIVITYID) VALUES (5611, 5614)")
+
+        Dim found = Instance.VendorServicesAgent().VendorQuickSearch("", "5602").Tables(0)
+        Assert.Equal("562", found.Rows(0)("VENDORID").ToString())
+        Assert.Equal("9 Oak St", found.Rows(0)("PHYSICALADDRESS").ToString())
+        ' the follow-up 5614 alone goes under the new vendor's event; then the event with what is left under it
+        Instance.VendorServicesAgent().VendorEventReassign(Nothing, "5614", "562", "5621", True, False, "clinic1")
+        Instance.VendorServicesAgent().VendorEventReassign("5611", Nothing, "562", Nothing, False, False, "clinic1")
+
+        Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM (SELECT VENDORID FROM EVENT WHERE EVENTID IN (5611, 5621) UNION ALL SELECT VENDORID FROM FOLLOWUPACTIVITY WHERE FOLLOWUPACTIVITYID BETWEEN 5612 AND 5614) x WHERE VENDORID <> '562'")))
+        Assert.Equal(5621L, CLng(central.ExecuteScalar("SELECT EVENTID FROM EVENTRELATIONSHIP WHERE FOLLOWUPACTIVITYID = 5614")))
+        Assert.Equal(5611L, CLng(central.ExecuteScalar("SELECT EVENTID FROM EVENTRELATIONSHIP WHERE FOLLOWUPACTIVITYID = 5612")))
+    End Sub
+
+End Class
