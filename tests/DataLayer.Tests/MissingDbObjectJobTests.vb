@@ -93,3 +93,57 @@ Public Class VendorEventObjectJobTests
     End Sub
 
 End Class
+
+''' <summary>
+''' F1 folder's Nutrition Education tab (offline at the Central Clinic): a goal (062 frmGoal, SaveGoal) and the materials
+''' given (062 frmMaterialContact, SaveMaterialContact), saved and then edited to another date.
+''' </summary>
+Public Class NutritionEducationContactJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub AGoalIsSavedAndMovedToItsNewDate()
+        AddHousehold("10000061")
+        AddMember("20000061", "10000061", "Gina", Today.AddYears(-25), "P")
+        Dim goal As New WIC.Participant.GoalContact
+        goal.StateWicId = "20000061" : goal.ContactDate = Today.AddDays(-2) : goal.GoalCode = "1" : goal.GoalResultCode = "2" : goal.WicStatus = "P" : goal.ModifyUser = "clinic1"
+        goal = Instance.ParticipantServicesAgent().SaveGoal(goal)
+        goal.ContactDate = Today
+        Instance.ParticipantServicesAgent().SaveGoal(goal)
+
+        Dim helper = mServer.NewHelper()
+        Assert.Equal(1L, CLng(helper.ExecuteScalar("SELECT COUNT(*) FROM GOALCONTACT WHERE STATEWICID = '20000061'")))
+        Assert.Equal("2", helper.ExecuteScalar(String.Format("SELECT GOALRESULT FROM GOALCONTACT WHERE STATEWICID = '20000061' AND GOAL = '1' AND CONTACTDATE = '{0:yyyy-MM-dd}'", Today)))
+    End Sub
+
+    <Fact>
+    Public Sub TheMaterialsGivenAreSavedAndReplacedWhenTheContactIsEdited()
+        AddHousehold("10000062")
+        AddMember("20000062", "10000062", "Mia", Today.AddYears(-25), "P")
+        Dim save = Sub(day As Date, oldDay As Date, ids As Integer())
+                       Using ds As New WIC.Participant.dsMaterialContact
+                           For Each id In ids
+                               Dim row = ds.MATERIALCONTACT.NewMATERIALCONTACTRow
+                               row.STATEWICID = "20000062" : row.MATERIALDATE = day : row.MATERIALID = id : row.MODIFYUSERID = "clinic1" : row.MODIFYDTTM = Now
+                               If oldDay <> Date.MinValue Then row.OLDMATERIALDATE = oldDay
+                               ds.MATERIALCONTACT.AddMATERIALCONTACTRow(row)
+                           Next
+                           ds.AcceptChanges()
+                           Instance.ParticipantServicesAgent().SaveMaterialContact(ds)
+                       End Using
+                   End Sub
+        save(Today.AddDays(-3), Date.MinValue, {1, 2})
+        save(Today.AddDays(-1), Today.AddDays(-3), {2, 3})
+
+        Dim helper = mServer.NewHelper()
+        Assert.Equal(5L, CLng(helper.ExecuteScalar(String.Format("SELECT SUM(MATERIALID) FROM MaterialContact WHERE STATEWICID = '20000062' AND MaterialDate = '{0:yyyy-MM-dd}'", Today.AddDays(-1)))))
+        Assert.Equal(2L, CLng(helper.ExecuteScalar("SELECT COUNT(*) FROM MaterialContact WHERE STATEWICID = '20000062'")))
+        Assert.ThrowsAny(Of Exception)(Sub() save(Today.AddDays(-1), Date.MinValue, {3}))
+    End Sub
+
+End Class
