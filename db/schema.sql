@@ -7483,6 +7483,14 @@ CREATE VIEW V_LINK_MOTHER_TO_CHILDREN AS
 SELECT m.STATEWICID, m.HOUSEHOLDID, IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, '') AS Name, m.DATEOFBIRTH
 FROM MEMBER m WHERE m.WICSTATUS IN ('I', 'C');
 
+-- V_LINK_CHILDREN_TO_MOTHER: Mapping/ParticipantLinkItemMapping.vb (055 ParticipantManager.GetPossibleMothers, the
+-- mothers an infant's or child's link dialog (062 frmLinkedParticipant) offers, found by a DATEOFBIRTH about the
+-- child's birth date): each woman with a postpartum record, her actual delivery date as DATEOFBIRTH.
+CREATE VIEW V_LINK_CHILDREN_TO_MOTHER AS
+SELECT m.STATEWICID, m.HOUSEHOLDID, IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, '') AS Name, p.ACTDELIVDATE AS DATEOFBIRTH
+FROM MEMBER m JOIN POSTPARTUM p ON p.STATEWICID = m.STATEWICID
+WHERE p.ACTDELIVDATE IS NOT NULL;
+
 -- V_HOWHEARD (a view in the product; a table here): Mapping/Mappings.2.vb
 CREATE TABLE V_HOWHEARD (
     AGENCYID varchar(3) NULL,

@@ -147,3 +147,32 @@ Public Class NutritionEducationContactJobTests
     End Sub
 
 End Class
+
+''' <summary>
+''' F1 folder's Health Information > link an infant to the mother (062 frmLinkedParticipant, offline at the Central
+''' Clinic: GetPossibleMothers over V_LINK_CHILDREN_TO_MOTHER): the women delivered about the infant's birth date.
+''' </summary>
+Public Class LinkChildToMotherJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub TheMotherDeliveredOnTheInfantsBirthDateIsOffered()
+        Dim born = Today.AddMonths(-1)
+        AddHousehold("10000071")
+        AddMember("20000071", "10000071", "Rosa", Today.AddYears(-28), "B")
+        AddMember("20000072", "10000071", "Dora", Today.AddYears(-30), "N")
+        Exec("INSERT INTO POSTPARTUM (POSTPARTUMID, STATEWICID, ACTDELIVDATE) VALUES (71, '20000071', '{0:yyyy-MM-dd}')", born)
+        Exec("INSERT INTO POSTPARTUM (POSTPARTUMID, STATEWICID, ACTDELIVDATE) VALUES (72, '20000072', '{0:yyyy-MM-dd}')", born.AddDays(-20))
+
+        Dim mothers = Instance.ParticipantServicesAgent().GetPossibleMothers(born).Cast(Of WIC.Participant.ParticipantLinkItem)().ToList()
+
+        Assert.Equal({"20000071"}, mothers.Select(Function(m) m.StateWicId))
+        Assert.Equal("Rosa Lee", mothers(0).Name)
+    End Sub
+
+End Class
