@@ -176,3 +176,30 @@ Public Class LinkChildToMotherJobTests
     End Sub
 
 End Class
+
+''' <summary>
+''' ParticipantList clinic report list > Ineligibility (062 frmClinicReportDialog, offline at the Central Clinic:
+''' GetIneligibleMembers): the certifications found ineligible in the dates, counted by reason and WIC category.
+''' </summary>
+Public Class IneligibleMembersReportJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub TheCertificationsFoundIneligibleInTheDatesAreCountedByReasonAndCategory()
+        For Each c In {New With {.Id = 81, .Wic = "C", .Reason = "3", .Day = Today.AddDays(-5)}, New With {.Id = 82, .Wic = "C", .Reason = "3", .Day = Today.AddDays(-2)},
+                       New With {.Id = 83, .Wic = "P", .Reason = "2", .Day = Today.AddDays(-1)}, New With {.Id = 84, .Wic = "C", .Reason = "3", .Day = Today.AddDays(-40)}}
+            Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, AGENCYID, SERVICESITEID, CERTWICSTATUS, CERTINELIGIBLEDATE, CERTINELIGIBLEREASON) VALUES ({0}, '200000{0}', '010', '011', '{1}', '{2:yyyy-MM-dd}', '{3}')", c.Id, c.Wic, c.Day, c.Reason)
+        Next
+
+        Dim listed = Instance.ParticipantServicesAgent().GetIneligibleMembers("010", "011", Today.AddDays(-30), Today).Cast(Of WIC.Participant.IneligibleMemberListItem)().ToList()
+
+        Assert.Equal({"Not a resident of the state:1", "Over income:2"}, listed.Select(Function(i) i.IneligibilityReason & ":" & i.Count).OrderBy(Function(s) s))
+        Assert.All(listed, Sub(i) Assert.Equal("Central Clinic", i.ClinicName))
+    End Sub
+
+End Class
