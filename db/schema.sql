@@ -7452,6 +7452,14 @@ CREATE VIEW V_LINK_MOTHER_TO_CHILDREN AS
 SELECT m.STATEWICID, m.HOUSEHOLDID, IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, '') AS Name, m.DATEOFBIRTH
 FROM MEMBER m WHERE m.WICSTATUS IN ('I', 'C');
 
+-- V_LINK_CHILDREN_TO_MOTHER: Mapping/ParticipantLinkItemMapping.vb (055 ParticipantManager.GetPossibleMothers, the
+-- mothers an infant's or child's link dialog (062 frmLinkedParticipant) offers, found by a DATEOFBIRTH about the
+-- child's birth date): each woman with a postpartum record, her actual delivery date as DATEOFBIRTH.
+CREATE VIEW V_LINK_CHILDREN_TO_MOTHER AS
+SELECT m.STATEWICID, m.HOUSEHOLDID, IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, '') AS Name, p.ACTDELIVDATE AS DATEOFBIRTH
+FROM MEMBER m JOIN POSTPARTUM p ON p.STATEWICID = m.STATEWICID
+WHERE p.ACTDELIVDATE IS NOT NULL;
+
 -- V_HOWHEARD (a view in the product; a table here): Mapping/Mappings.2.vb
 CREATE TABLE V_HOWHEARD (
     AGENCYID varchar(3) NULL,
@@ -12001,6 +12009,25 @@ WHERE MONTH(c.CERTEFFECTIVEDATE) = ''{Month}'' AND YEAR(c.CERTEFFECTIVEDATE) = '
  AND MEMBER.AGENCYID=''{AGENCYID}''
 GROUP BY MEMBER.AGENCYID, a.NAME, MEMBER.SERVICESITEID, s.SERVICESITENAME
 ORDER BY MEMBER.AGENCYID, MEMBER.SERVICESITEID' AS SQLTEXT2;
+
+-- V_Upcoming_HighRisk_Appointments (043 CalendarManager.GetUpcomingHighRiskAppointments: the clinic's Upcoming High Risk
+-- Appointments report, 005 frmReportDialog; the caller filters by agency, clinic, date range and resource): each
+-- appointment of a member whose current certification is high risk (the certification flagged, or a high-risk risk
+-- factor assigned to it), with the clinic, the resource and the household's telephone and interpreter flag.
+CREATE VIEW V_Upcoming_HighRisk_Appointments AS
+SELECT p.AGENCYID AS AgencyId, p.SERVICESITEID AS ServiceSiteID, s.SERVICESITENAME AS ServiceSiteName,
+       RTRIM(COALESCE(m.LASTNAME, '')) || ', ' || COALESCE(m.FIRSTNAME, '') AS MemberName,
+       p.APPOINTMENTDATE AS AppointmentDate, p.APPOINTMENTTIME AS Appointmenttime,
+       p.APPOINTMENTRESOURCEID AS AppointmentResourceID, r.NAME AS ResourceName, p.STATEWICID AS StateWicID,
+       p.HOUSEHOLDID AS HouseholdId, 'Y' AS HighRisk, COALESCE(h.INTERPRETERNEEDED, 'N') AS InterpreterNeeded,
+       h.TELEPHONE1 AS Telephone1, p.APPOINTMENTTYPEID AS AppointmentTypeID
+FROM APPOINTMENT p
+JOIN MEMBER m ON m.STATEWICID = p.STATEWICID
+JOIN CERTCONTACT c ON c.CERTIFICATIONID = m.CERTIFICATIONID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = p.AGENCYID AND s.SERVICESITEID = p.SERVICESITEID
+LEFT JOIN APPOINTMENTRESOURCE r ON r.APPOINTMENTRESOURCEID = p.APPOINTMENTRESOURCEID
+WHERE c.HIGHRISK = 'Y' OR EXISTS (SELECT 1 FROM RISKFACTOR rf WHERE rf.CERTIFICATIONID = c.CERTIFICATIONID AND rf.HIGHRISK = 'Y');
 
 -- ======== ParticipantFolder issuing food benefits (F5: 009 frmChecksIssuance / CheckProcess)
 -- V_OUTSTANDINGSETS: 050 Mapping/FoodInstrumentSetListItemMapping.vb and FoodInstrumetSetListItemMapping.vb
