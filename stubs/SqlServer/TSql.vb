@@ -430,6 +430,7 @@ Friend Module TSql
         Dim limits As New List(Of KeyValuePair(Of Integer, String))
         Dim depth As Integer = 0
         Dim isCreateTable As Boolean = FirstWord(L) = "CREATE" AndAlso FirstWord(L, 1) = "TABLE"
+        Dim seqRow As String = Nothing
         Dim i As Integer = 0
         While i < L.Count
             Dim t As Tok = L(i)
@@ -514,13 +515,21 @@ Friend Module TSql
                         ' a row inserted without it gets the next number, which @@IDENTITY and SCOPE_IDENTITY()
                         ' read back. That takes the table's one-column primary key on it (PRIMARY KEY (Id)), or,
                         ' when the table names no primary key, PRIMARY KEY here; a column of a wider primary key
-                        ' is given no number. Seed and increment are not kept: numbers start at 1 and go up by 1.
+                        ' is given no number. The increment is not kept: numbers go up by 1. A seed other than 1 makes
+                        ' the column AUTOINCREMENT (its table key moved onto it) with the seed less 1 as its sequence.
                         Dim last As Integer = If(nt IsNot Nothing AndAlso nt.Kind = TK.LParen, MatchParen(L, nx), i)
+                        Dim seed As Long = 1
+                        If last > i Then Long.TryParse(L(NextSig(L, nx)).Text, seed)
                         L.RemoveRange(i, last - i + 1)
                         Dim typeStart As Integer = If(L(pv).Kind = TK.RParen, PrevSig(L, MatchParenBack(L, pv)), pv)
                         L.RemoveRange(typeStart, pv - typeStart + 1)
-                        Dim hasKey As Boolean = L.Any(Function(x) x.Isw("PRIMARY"))
-                        L.Insert(typeStart, W(If(hasKey, "INTEGER", "INTEGER PRIMARY KEY")))
+                        Dim keyAt As Integer = L.FindIndex(Function(x) x.Isw("PRIMARY"))
+                        If seed <> 1 AndAlso keyAt > typeStart Then
+                            L.RemoveRange(PrevSig(L, keyAt), MatchParen(L, NextSig(L, NextSig(L, keyAt))) - PrevSig(L, keyAt) + 1)
+                            keyAt = -1
+                        End If
+                        If seed <> 1 Then seqRow = "; INSERT INTO sqlite_sequence (name, seq) VALUES ('" & FirstWord(L, 2) & "', " & (seed - 1) & ")"
+                        L.Insert(typeStart, W(If(keyAt >= 0, "INTEGER", If(seed <> 1, "INTEGER PRIMARY KEY AUTOINCREMENT", "INTEGER PRIMARY KEY"))))
                         i = typeStart + 1
                         Continue While
                     End If
@@ -635,7 +644,7 @@ Friend Module TSql
         DatePlus(L, ctx)
         Concatenation(L, ctx)
         NumberComparison(L, ctx)
-        Return Join(L)
+        Return Join(L) & seqRow
     End Function
 
     ''' <summary>
