@@ -11,6 +11,10 @@ Public Class RefUtilStateJobTests
     Public Sub New(services As WebServicesStandIn)
         mServices = services
         mServices.WorkOnlineAs("clinic1", "Clinic123!")
+        ' The windows' process reads the dictionary on first use, after the login's update; in this test process an earlier
+        ' class may have read another stand-in's: it is read again from this one.
+        Call New WIC.LocalCache.LocalReferenceData().GetDataView(WIC.LocalCache.LocalReferenceData.TableEnum.ReferenceDictionary, True)
+        GetType(WIC.LocalCache.Dictionary).GetField("m_ReferenceDictionary", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
     End Sub
 
     <Fact>
