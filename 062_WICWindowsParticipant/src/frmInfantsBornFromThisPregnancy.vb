@@ -379,6 +379,7 @@ Partial Public Class frmInfantsBornFromThisPregnancy
                             .IsStateOfficeViewOnlyMode = mIsStateOfficeViewOnlyMode
                             .SelectedInfantId = Me.dgInfants.CurrentCell.RowNumber
                             .IsInCGSMode = IsInCGSMode
+                            .ActualDeliveryDate = ActualDeliveryDate
                         End With
                         If frmInfantInfo1.ShowDialog = DialogResult.OK Then
                             mParticipant = Nothing
