@@ -1,0 +1,87 @@
+Imports System.Windows.Forms
+Imports WIC.Participant
+Imports WIC.Security
+Imports WIC.Shared.Security
+
+''' <summary>
+''' Issue 53 (F2 infant): Infants Born From This Pregnancy (062 frmInfantsBornFromThisPregnancy) > Edit opens the infant's
+''' dialog (frmAddInfantInfo) with the actual delivery date, as Add does: the dialog counts a new infant's age from it, and
+''' with 01/01/0001 it unchecked and greyed Breastfeeding Now.
+''' </summary>
+Public Class InfantEditJobTests
+    Implements IClassFixture(Of StandInServer)
+
+    ''' <summary>A staff member holding every function (the clinic role's permissions).</summary>
+    Private Class AllowedStaffMember
+        Implements IStaffMember
+        Public ReadOnly Property Identity As System.Security.Principal.IIdentity Implements System.Security.Principal.IPrincipal.Identity
+            Get
+                Return New System.Security.Principal.GenericIdentity("clinic1")
+            End Get
+        End Property
+        Public Function IsInRole(role As String) As Boolean Implements System.Security.Principal.IPrincipal.IsInRole
+            Return True
+        End Function
+        Public ReadOnly Property Location As ILocation Implements IStaffMember.Location
+            Get
+                Dim clinic As New WIC.Security.Location
+                clinic.AgencyId = "010"
+                clinic.ClinicId = "011"
+                Return clinic
+            End Get
+        End Property
+        Public ReadOnly Property Roles As Roles Implements IStaffMember.Roles
+            Get
+                Return New Roles
+            End Get
+        End Property
+        Public Function HasPermission(accessLevel As AccessLevelTypeEnum, feature As FeatureTypeEnum) As Boolean Implements IStaffMember.HasPermission
+            Return True
+        End Function
+        Public Function HasPermission(permission As FeaturePermissionListItem) As Boolean Implements IStaffMember.HasPermission
+            Return True
+        End Function
+        Public Sub SetUser(user As IUser) Implements IStaffMember.SetUser
+        End Sub
+        Public Sub SetRoles(roles As Roles) Implements IStaffMember.SetRoles
+        End Sub
+        Public Sub SetLocation(location As ILocation) Implements IStaffMember.SetLocation
+        End Sub
+    End Class
+
+    Public Sub New(server As StandInServer)
+        server.UseAsLocalDatabase()
+        ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        ApplicationManager.CurrentStaffMember = New AllowedStaffMember()
+    End Sub
+
+    <Fact>
+    Public Sub EditOpensTheInfantWithTheActualDeliveryDate()
+        Dim participant As New Participant()
+        participant.Member = New Member()
+        participant.Postpartum = New Postpartum()
+        participant.PostPartumInfants = New PostPartumInfants()
+        participant.PostPartumInfants.Add(New PostPartumInfant())
+        Dim seen As Date = Date.MaxValue
+        Using infants As New WIC.Windows.Participant.frmInfantsBornFromThisPregnancy(), clock As New Timer()
+            infants.Participant = participant
+            infants.ActualDeliveryDate = #12/1/2026#
+            clock.Interval = 200
+            AddHandler clock.Tick, Sub()
+                                       For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                           If TypeOf open Is WIC.Windows.Participant.frmAddInfantInfo Then seen = CType(open, WIC.Windows.Participant.frmAddInfantInfo).ActualDeliveryDate
+                                           If open IsNot infants Then open.Close()
+                                       Next
+                                   End Sub
+            clock.Start()
+            Try
+                GetType(WIC.Windows.Participant.frmInfantsBornFromThisPregnancy).GetMethod("Verify", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(infants, {"Edit"})
+            Catch ex As Reflection.TargetInvocationException
+                ' the grid rebuilt after the dialog: what it reports is not this job
+            End Try
+            clock.Stop()
+        End Using
+        Assert.Equal(#12/1/2026#, seen)
+    End Sub
+
+End Class
