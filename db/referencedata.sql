@@ -2211,6 +2211,11 @@ INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, STATECD, ZIPCODE, COUNTYCD, LEGALMU
 -- Their ids are of the form GetNextWicId and GetNextHouseholdId hand out (eight digits: the certification's income step
 -- reads a WIC id as a number); the members and households registered next take the numbers after them.
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('MEMBER', 102), ('HOUSEHOLD', 102);
+-- Their woman records (a registration saves one for every woman, 055 ParticipantManager SaveWoman; once she has a
+-- postpartum record the Health Information page reads her history of births from it).
+INSERT INTO WOMAN (STATEWICID, LOWBIRTHWEIGHT, PREMATUREBIRTH, NEONATALDEATH, DIABETESMELLITUS, GESTATIONALDIABETES, PREECLAMPSIA, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES
+    ('00000101', 'N', 'N', 'N', 'N', 'N', 'N', 'clinic1', '2024-01-01', 'N'),
+    ('00000102', 'N', 'N', 'N', 'N', 'N', 'N', 'clinic1', '2024-01-01', 'N');
 -- D1 the food instruments of those lists, issued by serial number, and their items (001 frmRedemption redeems them at
 -- the counter: milk and cereal by the package, fruits and vegetables in cents of cash value), and the UPCs and PLUs the
 -- counter takes for them (EbtAuthorizedUpc: a UPC's item, price and package; PLU 4011 is weighed and priced from the
