@@ -6,7 +6,7 @@ Imports WIC.Shared.Security
 ''' <summary>
 ''' Issue 53 (F2 infant): Infants Born From This Pregnancy (062 frmInfantsBornFromThisPregnancy) > Edit opens the infant's
 ''' dialog (frmAddInfantInfo) with the actual delivery date, as Add does: the dialog counts a new infant's age from it, and
-''' with 01/01/0001 it unchecked and greyed Breastfeeding Now.
+''' with 01/01/0001 it unchecked and greyed Breastfeeding Now; and the shipped woman's Health Information page.
 ''' </summary>
 Public Class InfantEditJobTests
     Implements IClassFixture(Of StandInServer)
@@ -82,6 +82,14 @@ Public Class InfantEditJobTests
             clock.Stop()
         End Using
         Assert.Equal(#12/1/2026#, seen)
+    End Sub
+
+    ''' <summary>Her Health Information page, once she has a postpartum record, reads her history from her woman record.</summary>
+    <Fact>
+    Public Sub TheShippedWomanComesWithHerWomanRecord()
+        Dim participant = WIC.ServiceAgents.Instance.ParticipantServicesAgent().GetParticipant("00000101")
+
+        Assert.NotNull(participant.Woman)
     End Sub
 
 End Class
