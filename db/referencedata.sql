@@ -1274,9 +1274,9 @@ INSERT INTO EBTMARVARIABLE (EBTMARVARIABLEID, DAYSBETWEENRECALCULATIONS, DAYSINP
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('QUALATIAReturnFileServiceInterval', '15');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('EBTReconciliationDaysBack', '30');
 -- The EBT batch files sent to the processor (041 BatchProcessManager.SendEbtBatchFiles, VendorList's Send EBT Vendor
--- File): the folder they are written to for it, each file's name and its batch transaction type (the
--- EBTBatchFileNames the EBT management window numbers them by).
-INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('FileSendPath', 'EBT/Send');
+-- File): the folder they are written to for it (the EBT processor stand-in's own folder), each file's name and its batch
+-- transaction type (the EBTBatchFileNames the EBT management window numbers them by).
+INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('FileSendPath', 'EBTProcessor/Inbox');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('CatSubcatFileName', 'WICCATSUB');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('CatSubcatTransactionType', 'CATSUBCAT');
 INSERT INTO EBTCONNECTIONINFO (NAME, VALUE) VALUES ('APLFileName', 'WICAPL');
