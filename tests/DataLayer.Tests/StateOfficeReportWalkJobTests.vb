@@ -1,0 +1,24 @@
+''' <summary>
+''' h50b the state office report list (issues 50/55) walked on data with rows: Formula Usage reads its query from the text
+''' of V_FORMULA_USAGE_ITEMS (044 CaseLoadManager.GetFormualUsageItems, as the services stand-in hands it on).
+''' </summary>
+Public Class StateOfficeReportWalkJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub FormulaUsageListsTheFormulaIssuedAndRedeemedInTheMonth()
+        AddHousehold("10000501")
+        AddMember("20000501", "10000501", "Ivy", New Date(2026, 9, 1), "I", 501, New Date(2027, 8, 31))
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE) VALUES (501, '20000501', '010', '011', 'I', '2026-12-01', 202612), (502, '20000501', '010', '011', 'I', '2026-11-01', 202611)")
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE) VALUES (501, 501, 'F0000501', 'QF1', 31, '2026-12-05'), (502, 501, 'F0000502', 'QF1', NULL, NULL), (503, 502, 'F0000503', 'QF1', 30, '2026-11-05')")
+        Exec("INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, ITEMQUANTITY, FOODITEMID) VALUES (501, 203, 9, 103), (502, 203, 9, 103), (503, 203, 9, 103)")
+
+        Dim items = New WIC.CaseloadMgmt.CaseLoadManager().GetFormualUsageItems("010", "(all)", "(all)", "203", 12, 2026).Cast(Of WIC.CaseloadMgmt.FormulaUsageListItem)()
+        Assert.Equal({"202612:I:QF1:2:1:31:Ivy:011"}, items.Where(Function(i) i.FirstName = "Ivy").Select(Function(i) i.ParticipationDate & ":" & i.WicStatusCode & ":" & i.FoodInstrumentType & ":" & i.FITypeNumIssued & ":" & i.FITypeRedeemed & ":" & CInt(i.FIAmountRedeemed) & ":" & i.FirstName & ":" & i.ServiceSiteId))
+    End Sub
+End Class
