@@ -5306,13 +5306,17 @@ WHERE f.PAIDDATE IS NOT NULL AND f.PAIDDATE < DATEADD(day, 1, ''SelectedEndDate'
   AND (f.PAIDDATE >= ''SelectedStartDate'' OR ISNULL(f.VOIDEDDATE, ISNULL(f.REPORTEDSTOLENDATE, f.REPORTEDLOSTDATE)) >= ''SelectedStartDate'')
 ORDER BY s.AGENCYID, s.SERVICESITEID, f.SERIALNO' AS SQLTEXT;
 
--- V_VOIDED_FOODINSTRUMENTS (a view in the product; a table here): Mapping/VoidedFIListItemMapping.vb
-CREATE TABLE V_VOIDED_FOODINSTRUMENTS (
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    VoidedReasonCode varchar(141) NULL,
-    VoidedDate datetime NULL
-);
+-- V_VOIDED_FOODINSTRUMENTS: the voided instruments (050 FoodInstrumentsManager.GetVoidedFoodInstruments filters the
+-- void date to the month and, by clinic, the agency): the set's agency and the void reason's description (its code
+-- where the dictionary has none).
+CREATE VIEW V_VOIDED_FOODINSTRUMENTS AS
+SELECT s.AGENCYID AS AgencyId, a.NAME AS AgencyName, COALESCE(r.DESCRIPTION, f.VOIDREASON) AS VoidedReasonCode,
+       f.VOIDEDDATE AS VoidedDate
+FROM FOODINSTRUMENT f
+JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
+JOIN AGENCY a ON a.AGENCYID = s.AGENCYID
+LEFT JOIN REFERENCEDICTIONARY r ON r.CATEGORY = 'VOIDREASON' AND r.EXTERNALID = f.VOIDREASON
+WHERE f.VOIDEDDATE IS NOT NULL;
 
 -- ======== 051_WIC
 

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' h50b the state office report list (issues 50/55) walked on data with rows: Formula Usage reads its query from the text
-''' of V_FORMULA_USAGE_ITEMS (044 CaseLoadManager.GetFormualUsageItems, as the services stand-in hands it on).
+''' of V_FORMULA_USAGE_ITEMS (044 CaseLoadManager.GetFormualUsageItems, as the services stand-in hands it on); Voided Food
+''' Instruments reads V_VOIDED_FOODINSTRUMENTS (050 FoodInstrumentsManager.GetVoidedFoodInstruments).
 ''' </summary>
 Public Class StateOfficeReportWalkJobTests
     Inherits ClinicJobTestBase
@@ -20,5 +21,16 @@ Public Class StateOfficeReportWalkJobTests
 
         Dim items = New WIC.CaseloadMgmt.CaseLoadManager().GetFormualUsageItems("010", "(all)", "(all)", "203", 12, 2026).Cast(Of WIC.CaseloadMgmt.FormulaUsageListItem)()
         Assert.Equal({"202612:I:QF1:2:1:31:Ivy:011"}, items.Where(Function(i) i.FirstName = "Ivy").Select(Function(i) i.ParticipationDate & ":" & i.WicStatusCode & ":" & i.FoodInstrumentType & ":" & i.FITypeNumIssued & ":" & i.FITypeRedeemed & ":" & CInt(i.FIAmountRedeemed) & ":" & i.FirstName & ":" & i.ServiceSiteId))
+    End Sub
+
+    <Fact>
+    Public Sub VoidedFoodInstrumentsListTheMonthsVoidsOfTheAgencyWithTheirReason()
+        AddHousehold("10000511")
+        AddMember("20000511", "10000511", "Carl", New Date(2024, 10, 1), "C")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE) VALUES (511, '20000511', '010', '011', 'C', '2026-12-01', 202612)")
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, VOIDEDDATE, VOIDREASON) VALUES (511, 511, 'V0000511', '2026-12-09', '2'), (512, 511, 'V0000512', '2026-11-30', '1'), (513, 511, 'V0000513', NULL, NULL)")
+
+        Dim items = New WIC.FoodInstruments.FoodInstrumentsManager().GetVoidedFoodInstruments(12, 2026, StateOfficeReportEnum.Clinic, "010").Cast(Of WIC.FoodInstruments.VoidedFIListItem)()
+        Assert.Equal({"010:Central Agency:Damaged:2026-12-09"}, items.Select(Function(i) i.AgencyId & ":" & i.AgencyName & ":" & i.VoidedReasonCode & ":" & i.VoIdedDate.ToString("yyyy-MM-dd")))
     End Sub
 End Class
