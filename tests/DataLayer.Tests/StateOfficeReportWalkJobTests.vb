@@ -1,7 +1,8 @@
 ''' <summary>
 ''' h50b the state office report list (issues 50/55) walked on data with rows: Formula Usage reads its query from the text
 ''' of V_FORMULA_USAGE_ITEMS (044 CaseLoadManager.GetFormualUsageItems, as the services stand-in hands it on); Voided Food
-''' Instruments reads V_VOIDED_FOODINSTRUMENTS (050 FoodInstrumentsManager.GetVoidedFoodInstruments).
+''' Instruments reads V_VOIDED_FOODINSTRUMENTS (050 FoodInstrumentsManager.GetVoidedFoodInstruments); Food Instrument
+''' Redemption the query text of V_FI_RECS_SQLTEXT (044 CaseLoadManager.GetFIRedemptions).
 ''' </summary>
 Public Class StateOfficeReportWalkJobTests
     Inherits ClinicJobTestBase
@@ -32,5 +33,16 @@ Public Class StateOfficeReportWalkJobTests
 
         Dim items = New WIC.FoodInstruments.FoodInstrumentsManager().GetVoidedFoodInstruments(12, 2026, StateOfficeReportEnum.Clinic, "010").Cast(Of WIC.FoodInstruments.VoidedFIListItem)()
         Assert.Equal({"010:Central Agency:Damaged:2026-12-09"}, items.Select(Function(i) i.AgencyId & ":" & i.AgencyName & ":" & i.VoidedReasonCode & ":" & i.VoIdedDate.ToString("yyyy-MM-dd")))
+    End Sub
+
+    <Fact>
+    Public Sub FoodInstrumentRedemptionCountsTheMonthsInstrumentsIssuedAndPaidByType()
+        AddHousehold("10000521")
+        AddMember("20000521", "10000521", "Carl", New Date(2024, 10, 1), "C")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, PRIORITY, ISSUEDDATE, PARTICIPATIONDATE) VALUES (521, '20000521', '010', '011', 'C', '3', '2026-12-01', 202612), (522, '20000521', '010', '011', 'C', '3', '2026-11-01', 202611)")
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE) VALUES (521, 521, 'R0000521', 'QC1', 12.25, '2026-12-08'), (522, 521, 'R0000522', 'QC1', NULL, NULL), (523, 521, 'R0000523', 'QC2', 4, '2026-12-09'), (524, 522, 'R0000524', 'QC1', 9, '2026-11-09')")
+
+        Dim items = New WIC.CaseloadMgmt.CaseLoadManager().GetFIRedemptions("010", "011", "C", "", 12, 2026).Cast(Of WIC.CaseloadMgmt.FIRedemptionListItem)()
+        Assert.Equal({"00QC1:2:1:12.25:3:2", "00QC2:1:1:4.00:3:2"}, items.OrderBy(Function(i) i.FIType).Select(Function(i) i.FIType & ":" & i.FITypeNumIssued & ":" & i.FITypeRedeemed & ":" & i.FIAmountRedeemed.ToString("0.00") & ":" & i.TotalFIIssued & ":" & i.TotalFIRedeemed))
     End Sub
 End Class
