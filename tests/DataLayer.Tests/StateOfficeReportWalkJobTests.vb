@@ -2,7 +2,8 @@
 ''' h50b the state office report list (issues 50/55) walked on data with rows: Formula Usage reads its query from the text
 ''' of V_FORMULA_USAGE_ITEMS (044 CaseLoadManager.GetFormualUsageItems, as the services stand-in hands it on); Voided Food
 ''' Instruments reads V_VOIDED_FOODINSTRUMENTS (050 FoodInstrumentsManager.GetVoidedFoodInstruments); Food Instrument
-''' Redemption the query text of V_FI_RECS_SQLTEXT (044 CaseLoadManager.GetFIRedemptions).
+''' Redemption the query text of V_FI_RECS_SQLTEXT (044 CaseLoadManager.GetFIRedemptions); Waiting List Summary
+''' V_WAITINGLISTSUMMARY (055 ParticipantManager.GetWaitingPriorities).
 ''' </summary>
 Public Class StateOfficeReportWalkJobTests
     Inherits ClinicJobTestBase
@@ -44,5 +45,17 @@ Public Class StateOfficeReportWalkJobTests
 
         Dim items = New WIC.CaseloadMgmt.CaseLoadManager().GetFIRedemptions("010", "011", "C", "", 12, 2026).Cast(Of WIC.CaseloadMgmt.FIRedemptionListItem)()
         Assert.Equal({"00QC1:2:1:12.25:3:2", "00QC2:1:1:4.00:3:2"}, items.OrderBy(Function(i) i.FIType).Select(Function(i) i.FIType & ":" & i.FITypeNumIssued & ":" & i.FITypeRedeemed & ":" & i.FIAmountRedeemed.ToString("0.00") & ":" & i.TotalFIIssued & ":" & i.TotalFIRedeemed))
+    End Sub
+
+    <Fact>
+    Public Sub WaitingListSummaryCountsTheApplicantsOnTheListByPriorityAndStatus()
+        AddHousehold("10000531")
+        AddMember("20000531", "10000531", "Carl", New Date(2024, 10, 1), "C")
+        AddMember("20000532", "10000531", "Ivy", New Date(2026, 9, 1), "I")
+        AddMember("20000533", "10000531", "Cora", New Date(2023, 10, 1), "C")
+        Exec("INSERT INTO WAITINGLIST (STATEWICID, ADDEDDATE, PRIORITY, REASONREMOVED) VALUES ('20000531', '2026-12-01', '5', NULL), ('20000532', '2026-12-01', '5', NULL), ('20000533', '2026-12-01', '5', '1')")
+
+        Dim items = New WIC.Participant.ParticipantManager().GetWaitingPriorities().Cast(Of WIC.Participant.WaitingPriorityListItem)()
+        Assert.Equal({"011:5:1:1:0"}, items.Where(Function(i) i.Priority = "5").Select(Function(i) i.ClinicId & ":" & i.Priority & ":" & i.TotalC & ":" & i.TotalI & ":" & i.TotalP))
     End Sub
 End Class
