@@ -25,3 +25,31 @@ Public Class HouseholdActiveCertificationJobTests
     End Sub
 
 End Class
+
+''' <summary>
+''' Nutrition assessment questions by agency (062 frmInterviewAgencyQuestions / frmInterviewAgencyQuestionWizard2 ask
+''' ParticipantServicesAgent.CheckInterviewAgencyRecordInUse over uspInterviewAgencyRecordInUse before a row goes).
+''' </summary>
+Public Class InterviewAgencyRecordInUseJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub AQuestionIsInUseOnlyWhereAnAssessmentAnsweredItUnderThatAgencyRow()
+        Exec("INSERT INTO InterviewAgency (InterviewAgencyID, InterviewID, AgencyID, WICStatus, AgeCategoryID, AmountBreastfeeding) VALUES (5501, 551, '010', 'C', '1', NULL)")
+        Exec("INSERT INTO InterviewAgency (InterviewAgencyID, InterviewID, AgencyID, WICStatus, AgeCategoryID, AmountBreastfeeding) VALUES (5502, 552, '010', 'I', '1', NULL)")
+        Exec("INSERT INTO NutritionAssessmentContactItem (NutritionAssessmentContactItemID, NutritionAssessmentContactID, InterviewAgencyID, InterviewID, InterviewQuestionID, InterviewAnswerID) VALUES (5501, 5501, 5501, 551, 57, 2)")
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        Assert.True(agent.CheckInterviewAgencyRecordInUse("010", "C", "1", Nothing, 57, 0))
+        Assert.True(agent.CheckInterviewAgencyRecordInUse("010", "C", "1", Nothing, 57, 2))
+        Assert.False(agent.CheckInterviewAgencyRecordInUse("010", "C", "1", Nothing, 57, 3))
+        Assert.False(agent.CheckInterviewAgencyRecordInUse("010", "C", "1", Nothing, 58, 0))
+        Assert.False(agent.CheckInterviewAgencyRecordInUse("010", "I", "1", Nothing, 57, 0))
+    End Sub
+
+End Class
