@@ -53,3 +53,32 @@ Public Class InterviewAgencyRecordInUseJobTests
     End Sub
 
 End Class
+
+''' <summary>
+''' Certification guided script's nutrition assessment step (045 frmCertificationGuidedScript asks
+''' ParticipantServicesAgent.GetNutritionAssessmentExists and GetNutritionAssessmentHasRiskFactors for the
+''' certification's start date, over uspNutritionAssessmentExists and uspNutritionAssessmentHasRiskFactors).
+''' </summary>
+Public Class NutritionAssessmentOfCertificationJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub TheAssessmentAndItsRiskFactorsAreFoundForTheirCertificationOnly()
+        Exec("INSERT INTO NutritionAssessmentContact (NutritionAssessmentContactID, StateWICID, ContactDate, CertStartDate, RFAssigned) VALUES (5511, '20000561', '2026-03-02', '2026-03-02', 'Y')")
+        Exec("INSERT INTO NutritionAssessmentContactItemRiskFactor (NutritionAssessmentContactItemRiskFactorID, NutritionAssessmentContactID, NutritionAssessmentContactItemID, InterviewAgencyID, RiskFactorID) VALUES (5511, 5511, 5511, 5501, '201')")
+        Exec("INSERT INTO NutritionAssessmentContact (NutritionAssessmentContactID, StateWICID, ContactDate, CertStartDate, RFAssigned) VALUES (5512, '20000562', '2026-03-02', '2026-03-02', 'N')")
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        Assert.True(agent.GetNutritionAssessmentExists("20000561", New Date(2026, 3, 2), Date.MinValue))
+        Assert.False(agent.GetNutritionAssessmentExists("20000561", New Date(2025, 3, 2), Date.MinValue))
+        Assert.True(agent.GetNutritionAssessmentHasRiskFactors("20000561", New Date(2026, 3, 2), Date.MinValue))
+        Assert.True(agent.GetNutritionAssessmentExists("20000562", New Date(2026, 3, 2), Date.MinValue))
+        Assert.False(agent.GetNutritionAssessmentHasRiskFactors("20000562", New Date(2026, 3, 2), Date.MinValue))
+    End Sub
+
+End Class
