@@ -82,3 +82,33 @@ Public Class NutritionAssessmentOfCertificationJobTests
     End Sub
 
 End Class
+
+''' <summary>
+''' Participant Folder > Nutrition Assessment tab, deleting a contact (062 ctlInterviewAgencyTab calls
+''' ParticipantServicesAgent.DeleteNutritionAssessmentContact over uspNutritionAssessmentDeleteContact).
+''' </summary>
+Public Class NutritionAssessmentDeleteContactJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub OnlyTheContactOfThatDayGoesWithItsAnswersAndRiskFactors()
+        For Each c In {New With {.Id = 5521, .Day = "2026-03-02"}, New With {.Id = 5522, .Day = "2026-04-06"}}
+            Exec("INSERT INTO NutritionAssessmentContact (NutritionAssessmentContactID, StateWICID, ContactDate, CertStartDate, RFAssigned) VALUES ({0}, '20000571', '{1}', '2026-03-02', 'Y')", c.Id, c.Day)
+            Exec("INSERT INTO NutritionAssessmentContactItem (NutritionAssessmentContactItemID, NutritionAssessmentContactID, InterviewAgencyID, InterviewID, InterviewQuestionID, InterviewAnswerID) VALUES ({0}, {0}, 5501, 551, 57, 2)", c.Id)
+            Exec("INSERT INTO NutritionAssessmentContactItemRiskFactor (NutritionAssessmentContactItemRiskFactorID, NutritionAssessmentContactID, NutritionAssessmentContactItemID, InterviewAgencyID, RiskFactorID) VALUES ({0}, {0}, {0}, 5501, '201')", c.Id)
+        Next
+
+        Instance.ParticipantServicesAgent().DeleteNutritionAssessmentContact("20000571", New Date(2026, 3, 2))
+
+        Dim db = mServer.NewHelper()
+        Assert.Equal("1:5522", db.ExecuteScalar("SELECT CAST(COUNT(*) AS varchar(9)) + ':' + CAST(MAX(NutritionAssessmentContactID) AS varchar(9)) FROM NutritionAssessmentContact WHERE StateWICID = '20000571'").ToString())
+        Assert.Equal("1:5522", db.ExecuteScalar("SELECT CAST(COUNT(*) AS varchar(9)) + ':' + CAST(MAX(NutritionAssessmentContactID) AS varchar(9)) FROM NutritionAssessmentContactItem WHERE NutritionAssessmentContactItemID IN (5521, 5522)").ToString())
+        Assert.Equal("1:5522", db.ExecuteScalar("SELECT CAST(COUNT(*) AS varchar(9)) + ':' + CAST(MAX(NutritionAssessmentContactID) AS varchar(9)) FROM NutritionAssessmentContactItemRiskFactor WHERE NutritionAssessmentContactItemRiskFactorID IN (5521, 5522)").ToString())
+    End Sub
+
+End Class
