@@ -112,3 +112,33 @@ Public Class NutritionAssessmentDeleteContactJobTests
     End Sub
 
 End Class
+
+''' <summary>
+''' Reference utility > breastfeeding contact topics, delete a topic (066 frmBFContactTopics; the services hand it to
+''' ParticipantManager.DeleteBFContactTopic, which first calls uspDeleteBFCounselorContactTopics).
+''' </summary>
+Public Class DeleteBFContactTopicJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub TheTopicsUsesInCounselorContactsGoWithIt()
+        For Each topicId In {551, 552}
+            Exec("INSERT INTO BFCONTACTTOPIC (BFCONTACTTOPICID, DESCRIPTION, ACTIVE) VALUES ({0}, 'Topic {0}', 'Y')", topicId)
+            Exec("INSERT INTO BFCOUNSELORCONTACTTOPIC (BFCOUNSELORCONTACTID, BFCONTACTTOPICID) VALUES (5531, {0})", topicId)
+        Next
+        Dim topic As New WIC.Breastfeeding.BFContactTopic
+        topic.BFContactTopicId = 551
+
+        Dim manager As New WIC.Participant.ParticipantManager
+        manager.DeleteBFContactTopic(topic)
+
+        Dim db = mServer.NewHelper()
+        Assert.Equal("552:1", db.ExecuteScalar("SELECT CAST(MAX(BFCONTACTTOPICID) AS varchar(9)) + ':' + CAST(COUNT(*) AS varchar(9)) FROM BFCOUNSELORCONTACTTOPIC WHERE BFCOUNSELORCONTACTID = 5531").ToString())
+    End Sub
+
+End Class
