@@ -12,8 +12,8 @@
 ' bad PIN count reset and benefit issuance of a household (its transaction code, date, time, return code and, for a
 ' benefit, the issuance number and each item's category, subcategory and quantity) and answers a benefit history (3300)
 ' with the household's logged transactions between the dates asked for, a redemption history (3400) with the
-' redemptions it has seen and an account balance (3200) with the balances it holds (none: it keeps no balances and no
-' store redeems through it). For a benefit of a household it does not hold, and any other message, it is not
+' redemptions it has seen and an account balance (3200) with the benefits it took, by issuance and item (no store
+' redeems through it). For a benefit of a household it does not hold, and any other message, it is not
 ' available: HTTP 503 without an answer, which 052 QUALATIATransaction takes as no answer from the processor.
 
 
@@ -142,6 +142,17 @@ Namespace Global.WicServicesStandIn
                     For i As Integer = 0 To LogFields.Length - 1
                         Field(entry, LogFields(i)).InnerText = logged(i)
                     Next
+                Next
+            ElseIf reply.LocalName = "WIC_ACCT_BAL_REPLY" AndAlso IO.File.Exists(file) Then
+                ' The balance of each issuance and item it took (2000), none redeemed.
+                For Each item In IO.File.ReadAllLines(file).Select(Function(l) l.Split("|"c)).Where(Function(l) l(0) = "2000").GroupBy(Function(l) l(4) & "|" & l(5) & l(6))
+                    Dim entry As XmlElement = CType(reply.AppendChild(reply.OwnerDocument.CreateElement("ACCT_ENTRY", Schema)), XmlElement)
+                    Field(entry, "ISSUANCE_NUMBER").InnerText = item.Key.Split("|"c)(0)
+                    Field(entry, "CAT_SUBCAT").InnerText = item.Key.Split("|"c)(1)
+                    Field(entry, "AVAIL_QUANTITY").InnerText = item.Sum(Function(l) CLng(l(7))).ToString(New String("0"c, item.First()(7).Length))
+                    Field(entry, "MA_HOLD_QUANTITY").InnerText = "00000"
+                    Field(entry, "ACT_HOLD_QUANTITY").InnerText = "00000"
+                    Field(entry, "PENDING_IND").InnerText = "0"
                 Next
             End If
             Field(Field(reply, "ROW_INFO"), "CONTINUATION_IND").InnerText = "0"
