@@ -12,8 +12,8 @@
 ' bad PIN count reset and benefit issuance of a household (its transaction code, date, time, return code and, for a
 ' benefit, the issuance number and each item's category, subcategory and quantity) and answers a benefit history (3300)
 ' with the household's logged transactions between the dates asked for, a redemption history (3400) with the
-' redemptions it has seen and an account balance (3200) with the benefits it took, by issuance and item (no store
-' redeems through it). For a benefit of a household it does not hold, and any other message, it is not
+' redemptions it has seen and an account balance (3200) with the benefits it took less those voided (the benefit's
+' action code, logged last), by issuance and item (no store redeems through it). For a benefit of a household it does not hold, and any other message, it is not
 ' available: HTTP 503 without an answer, which 052 QUALATIATransaction takes as no answer from the processor.
 
 
@@ -144,12 +144,12 @@ Namespace Global.WicServicesStandIn
                     Next
                 Next
             ElseIf reply.LocalName = "WIC_ACCT_BAL_REPLY" AndAlso IO.File.Exists(file) Then
-                ' The balance of each issuance and item it took (2000), none redeemed.
+                ' The balance of each issuance and item it took (2000, action 01) less what was voided (02, 03), none redeemed.
                 For Each item In IO.File.ReadAllLines(file).Select(Function(l) l.Split("|"c)).Where(Function(l) l(0) = "2000").GroupBy(Function(l) l(4) & "|" & l(5) & l(6))
                     Dim entry As XmlElement = CType(reply.AppendChild(reply.OwnerDocument.CreateElement("ACCT_ENTRY", Schema)), XmlElement)
                     Field(entry, "ISSUANCE_NUMBER").InnerText = item.Key.Split("|"c)(0)
                     Field(entry, "CAT_SUBCAT").InnerText = item.Key.Split("|"c)(1)
-                    Field(entry, "AVAIL_QUANTITY").InnerText = item.Sum(Function(l) CLng(l(7))).ToString(New String("0"c, item.First()(7).Length))
+                    Field(entry, "AVAIL_QUANTITY").InnerText = item.Sum(Function(l) If(l.Length > 8 AndAlso l(8) <> "01", -CLng(l(7)), CLng(l(7)))).ToString(New String("0"c, item.First()(7).Length))
                     Field(entry, "MA_HOLD_QUANTITY").InnerText = "00000"
                     Field(entry, "ACT_HOLD_QUANTITY").InnerText = "00000"
                     Field(entry, "PENDING_IND").InnerText = "0"
@@ -164,7 +164,7 @@ Namespace Global.WicServicesStandIn
 
         ''' <summary>Logs a message served for a household: its code, date, time (HHmmssff) and return code, and a benefit's issuance number and item.</summary>
         Private Shared Sub Log(ByVal household As String, ByVal message As XmlElement, Optional ByVal item As XmlElement = Nothing)
-            Dim benefit() As String = If(item Is Nothing, {"", "", "", "00000"}, {Field(message, "ISSUANCE_NUMBER").InnerText, Field(item, "CATEGORY").InnerText, Field(item, "SUB_CAT").InnerText, Field(item, "QUANTITY").InnerText})
+            Dim benefit() As String = If(item Is Nothing, {"", "", "", "00000"}, {Field(message, "ISSUANCE_NUMBER").InnerText, Field(item, "CATEGORY").InnerText, Field(item, "SUB_CAT").InnerText, Field(item, "QUANTITY").InnerText, Field(message, "ACTION_CODE").InnerText})
             IO.File.AppendAllText(IO.Path.Combine(Folder, household & "_log.txt"), String.Join("|", Field(message, "TRANCODE").InnerText, Date.Now.ToString("yyyyMMdd|HHmmssff"), Field(message, "RETURN_CODE").InnerText, String.Join("|", benefit)) & vbLf)
         End Sub
 

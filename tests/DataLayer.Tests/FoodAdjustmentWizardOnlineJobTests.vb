@@ -17,7 +17,7 @@ Public Class FoodAdjustmentWizardOnlineJobTests
     End Sub
 
     <Fact>
-    Public Sub TheRemainingBenefitsAreTheBenefitsIssued()
+    Public Sub TheRemainingBenefitsAreTheBenefitsIssuedLessVoided()
         Dim account As New WIC.Participant.EBTHouseholdAccount(New WIC.Participant.dsEBTHouseholdAccount(), "vm")
         account.AddDemographicInfo("30000502", WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, "5555550502", "Eva", "", "Rowe", "2 Birch Street", "", "Capital City", "ZZ", "99002", Today.AddYears(-27), "012", "3"c)
         account.SetSPIRITCardholderID(WIC.Common.Utilities.EBTHouseholdAccountActionCode.Primary, "30000521")
@@ -31,8 +31,13 @@ Public Class FoodAdjustmentWizardOnlineJobTests
         items.ScriptItems.AddScriptItemsRow("03", "00", "03600", "100", "203", "0", "0")
         services.SaveEBTBenefitMessage("01", "30000502", Today.ToString("yyyyMMdd"), Today.AddDays(30).ToString("yyyyMMdd"), "100", "012", "2", items.GetXml(), "vm", "010", "012")
 
+        ' A void (as SendEBTVoid sends one for future benefits) of one of the two.
+        Dim voided As New WIC.Participant.dsQUALATIAScriptItem()
+        voided.ScriptItems.AddScriptItemsRow("02", "01", "00100", "100", "201", "0", "0")
+        services.SaveEBTBenefitMessage("02", "30000502", Today.ToString("yyyyMMdd"), Today.AddDays(30).ToString("yyyyMMdd"), "100", "012", "1", voided.GetXml(), "vm", "010", "012")
+
         Dim balance = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent().GetRemainingEbtBenefits("30000502", "30000521", "012", "010", True, "000000000000000")
-        Assert.Equal({"0201:2", "0300:36"}, balance.CurrentRemainingBenefits.Select(Function(b) b.CatSubcat & ":" & b.AvailQuantity & "@" & CInt(b.IssuanceNumber)).Select(Function(s) s.Replace("@100", "")).OrderBy(Function(s) s))
+        Assert.Equal({"0201:1", "0300:36"}, balance.CurrentRemainingBenefits.Select(Function(b) b.CatSubcat & ":" & b.AvailQuantity & "@" & CInt(b.IssuanceNumber)).Select(Function(s) s.Replace("@100", "")).OrderBy(Function(s) s))
     End Sub
 
 End Class
