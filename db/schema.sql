@@ -1504,20 +1504,17 @@ CREATE TABLE V_CLINIC_DETAIL_CALENDAR (
     ClinicName varchar(50) NULL
 );
 
--- V_GROUPCLASS_ROSTER (a view in the product; a table here): WIC/Calendar/Mapping/GroupClassRosterListItemMapping.vb
-CREATE TABLE V_GROUPCLASS_ROSTER (
-    ClassScheduleId int NULL,
-    AgencyID varchar(3) NULL,
-    ServiceSiteID varchar(3) NULL,
-    ClassDate datetime NULL,
-    ClassTime varchar(4) NULL,
-    Topic varchar(50) NULL,
-    Resource varchar(50) NULL,
-    Language varchar(135) NULL,
-    DURATION int NULL,
-    SEATAVAILABLE int NULL,
-    SEATSFILLED int NULL
-);
+-- V_GROUPCLASS_ROSTER: WIC/Calendar/Mapping/GroupClassRosterListItemMapping.vb (the roster window's class list): each
+-- scheduled group class (CLASSSCHEDULE) with its topic (CLASSTYPE), resource's name (APPOINTMENTRESOURCE) and language's
+-- description (dictionary LANGUAGE).
+CREATE VIEW V_GROUPCLASS_ROSTER AS
+SELECT cs.CLASSSCHEDULEID AS ClassScheduleId, cs.AGENCYID AS AgencyID, cs.SERVICESITEID AS ServiceSiteID,
+       cs.CLASSDATE AS ClassDate, cs.CLASSTIME AS ClassTime, ct.TOPIC AS Topic, ar.NAME AS Resource,
+       l.DESCRIPTION AS Language, cs.DURATION AS DURATION, cs.SEATAVAILABLE AS SEATAVAILABLE, cs.SEATSFILLED AS SEATSFILLED
+FROM CLASSSCHEDULE cs
+LEFT JOIN CLASSTYPE ct ON ct.CLASSTYPEID = cs.CLASSTYPEID
+LEFT JOIN APPOINTMENTRESOURCE ar ON ar.APPOINTMENTRESOURCEID = cs.APPOINTMENTRESOURCEID
+LEFT JOIN REFERENCEDICTIONARY l ON l.CATEGORY = 'LANGUAGE' AND l.EXTERNALID = cs.LANGUAGE;
 
 -- V_INITIAL_CERTIFICATION_PROCESSING_STANDARDS (a view in the product; a table here): WIC/Calendar/Mapping/MissedAppointmentListItemMapping.designer.vb
 CREATE TABLE V_INITIAL_CERTIFICATION_PROCESSING_STANDARDS (
