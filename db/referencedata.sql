@@ -1589,6 +1589,9 @@ SELECT 1, date(m, '+2 months', '-1 day'), date(m, '+1 month', '-1 day'), date(m,
 FROM (SELECT date('now', 'start of month') AS m, date('now', 'start of month', printf('-%d months', (strftime('%m', 'now') - 1) % 3)) AS q,
     date('now', 'start of month', printf('-%d months', (strftime('%m', 'now') - 1) % 6)) AS ch, date('now', 'start of month', printf('-%d months', (strftime('%m', 'now') + 2) % 6)) AS fh,
     date('now', 'start of month', printf('-%d months', (strftime('%m', 'now') + 2) % 12)) AS fy);
+-- The state fiscal year runs July to June (the state year reports' columns and headings, and the two state years a federal year spans).
+UPDATE PROCESSCONTROL SET STATECURYRSTARTDT = date('now', 'start of month', printf('-%d months', (strftime('%m', 'now') + 5) % 12)),
+    STATECURYRSTOPDT = date('now', 'start of month', printf('-%d months', (strftime('%m', 'now') + 5) % 12), '+12 months', '-1 day');
 -- ACCOUNTINGPERIOD: the accounting schedule (038 journal, accounting schedule and report windows), the twelve months of
 -- the federal fiscal year above, open; a period is the calendar month of its year, as the reports read it (ACCTGYR + LPAD(ACCTGPERIOD)).
 INSERT INTO ACCOUNTINGPERIOD (ACCTGYR, ACCTGPERIOD, ACCTGPERIODSTATUSCD, ACCTGPERIODDESC, STARTDT, ENDDT, CREATEUSERID, CREATEDTTM)
