@@ -9928,6 +9928,34 @@ CREATE TABLE VENDORPRICELIST (
     PRIMARY KEY (VENDORID, PRICELISTDATE)
 );
 
+-- v_CostContainmentFoodItems: 059 VendorManager.GetCostContainmentFoodItems (064 frmCostContainmentVerification, the
+-- Cost Containment follow-up of the vendor folder's Event Log): each of a vendor's price lists against each peer group's
+-- food items (PEERGROUPFOODITEM), with the item's description, the peer group's average price, the vendor's price on
+-- that list (VENDORPRICE, NULL where the list has none) and how far it is above (+) or below (-) the average, as a
+-- fraction of it (the grid shows it as a percent).
+CREATE VIEW v_CostContainmentFoodItems AS
+SELECT pl.VENDORID AS VENDORID, pl.PRICELISTDATE AS PRICELISTDATE, pg.PEERGROUP AS PEERGROUP,
+       pg.DISTRIBUTIONITEMID AS DISTRIBUTIONITEMID, fdi.DESCRIPTION AS Description, pg.AVERAGEPRICE AS Average,
+       vp.VENDORPRICE AS SurveyPrice,
+       CASE WHEN pg.AVERAGEPRICE > 0 AND vp.VENDORPRICE > 0
+            THEN ROUND((vp.VENDORPRICE - pg.AVERAGEPRICE) / pg.AVERAGEPRICE, 4) END AS PercentDifference
+FROM VENDORPRICELIST pl
+CROSS JOIN PEERGROUPFOODITEM pg
+JOIN FOODDISTRIBUTIONITEM fdi ON fdi.DISTRIBUTIONITEMID = pg.DISTRIBUTIONITEMID
+LEFT JOIN VENDORPRICE vp ON vp.VENDORID = pl.VENDORID AND vp.PRICELISTDATE = pl.PRICELISTDATE
+     AND vp.DISTRIBUTIONITEMID = pg.DISTRIBUTIONITEMID;
+
+-- CostContainment: the price counts a Cost Containment follow-up's approval or denial was based on (059 VendorManager
+-- .SaveCostContainmentDecision, GetCostContainmentSummary, DeleteCostContainment).
+CREATE TABLE CostContainment (
+    FOLLOWUPACTIVITYID int NOT NULL,
+    NumberOfPrices int NULL,
+    NumberOverAverage int NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    PRIMARY KEY (FOLLOWUPACTIVITYID)
+);
+
 -- VENDORRESCISSION: Mapping/RescissionMapping.vb
 CREATE TABLE VENDORRESCISSION (
     RESCISSIONID int NOT NULL,
