@@ -1095,7 +1095,7 @@ CREATE TABLE PeerCounselorReferral (
     ZIPCode varchar(10) NULL,
     CityStZIP varchar(10) NULL,
     Telephone varchar(15) NULL,
-    ReferralDate varchar(10) NOT NULL,
+    ReferralDate datetime NOT NULL,
     ReferralReason varchar(135) NULL,
     ExpectedDelivDate varchar(10) NULL,
     NextCheckSetAvail varchar(10) NULL,
