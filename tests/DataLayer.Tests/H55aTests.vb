@@ -102,6 +102,20 @@ Public Class H55aTests
     End Sub
 
     <Fact>
+    Public Sub ACategoryChangedInTheCertificationScriptIsKeptOnTheMemberWithHerChildOrWomanRows()
+        AddHousehold("10055005")
+        AddMember("20055006", "10055005", "Flo", Today.AddYears(-2), "P")
+        AddMember("20055007", "10055005", "Gia", Today.AddYears(-24), "P")
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        agent.CreateChildOrWoman("C", "20055006", Today.AddYears(-2), "F", "", "")
+        agent.CreateChildOrWoman("B", "20055007", Today.AddYears(-24), "F", "Gia", "Lee")
+
+        Assert.Equal("C|N", Scalar("SELECT m.WICSTATUS || '|' || IFNULL(c.HOUSEHOLDSMOKING, '') FROM MEMBER m JOIN CHILD c ON c.STATEWICID = m.STATEWICID WHERE m.STATEWICID = '20055006'"))
+        Assert.Equal("B|1|1|1", Scalar("SELECT WICSTATUS || '|' || (SELECT COUNT(*) FROM WOMAN WHERE STATEWICID = '20055007') || '|' || (SELECT COUNT(*) FROM PREGNANCY WHERE STATEWICID = '20055007') || '|' || (SELECT COUNT(*) FROM POSTPARTUM WHERE STATEWICID = '20055007') FROM MEMBER WHERE STATEWICID = '20055007'"))
+    End Sub
+
+    <Fact>
     Public Sub TheReceiptOfABatchIssuedSetIsScannedConfirmedAndForgotten()
         Exec("INSERT INTO BatchIssueDetail (BatchIssueID, FoodInstrumentSetID) VALUES (5501, 5501)")
         Dim agent = Instance.FoodInstrumentServiceAgent()
