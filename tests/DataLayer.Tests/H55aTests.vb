@@ -130,6 +130,21 @@ Public Class H55aTests
     End Sub
 
     <Fact>
+    Public Sub AddBenefitsToTheNewHouseholdFindsTheItemsRecoveredByItsHouseholdChange()
+        For Each d In {New With {.Id = 1, .Fi = 5501, .Type = "3", .Change = 5501, .Qty = 2},
+                       New With {.Id = 2, .Fi = 5502, .Type = "3", .Change = 5501, .Qty = 1},
+                       New With {.Id = 3, .Fi = 5501, .Type = "1", .Change = 0, .Qty = 4},
+                       New With {.Id = 4, .Fi = 5503, .Type = "3", .Change = 5502, .Qty = 3}}
+            Exec("INSERT INTO FOODINSTRUMENTITEMDETAIL (DETAILITEMID, FOODINSTRUMENTID, FOODCATEGORYCD, FOODSUBCATEGORYCD, DISTRIBUTIONITEMID, ITEMQUANTITY, TRANSACTIONTYPEID, HOUSEHOLDCHANGEEBTID, FOODINSTRUMENTSETID) VALUES ({0}, {1}, '02', '001', 1, {2}, '{3}', {4}, 5501)", d.Id, d.Fi, d.Qty, d.Type, d.Change)
+        Next
+
+        Dim rows = New ParticipantManager().GetFoodInstrumentItemDetails("5501", "3").Tables(0).Rows
+
+        Assert.Equal({"5501:2", "5502:1"}, rows.Cast(Of DataRow)().Select(Function(r) r("FoodInstrumentId").ToString() & ":" & CInt(r("ItemQuantity"))))
+        Assert.Equal("02", rows(0)("FoodCategoryCd").ToString())
+    End Sub
+
+    <Fact>
     Public Sub AnEbtIssuanceNumberIsTiedToTheSetSavedForIt()
         Exec("INSERT INTO EBTISSUANCECROSSREF (FOODINSTRUMENTSETID, CREATEUSERID) VALUES (0, 'setup')")
         Dim number = CInt(Scalar("SELECT MAX(EBTISSUANCENBR) FROM EBTISSUANCECROSSREF"))
