@@ -454,7 +454,7 @@ Public Class ctlNutritionContact
                             ' The With block captured the referral node before this reassignment.
                             ' .Nodes therefore still adds the detail row under the referral node,
                             ' not under the new node.
-                            oReferralNode = New System.Windows.Forms.TreeNode(Dictionary.GetListItemDescription(Dictionary.DictionaryCategoryEnum.PeerCounselorReferralContactType, oPeerCounselorReferralItem.RefDictExternalID, False))
+                            oReferralNode = New System.Windows.Forms.TreeNode(Dictionary.GetListItemDescription(Dictionary.DictionaryCategoryEnum.TopicDiscussed, oPeerCounselorReferralItem.RefDictExternalID, False))
                             oReferralNode.ImageIndex = 1
                             oReferralNode.SelectedImageIndex = 1
                             .Nodes.Add(oReferralNode)
