@@ -1439,9 +1439,12 @@ WITH RECURSIVE m(n) AS (SELECT 0 UNION ALL SELECT n + 1 FROM m WHERE n < 14)
 SELECT v.id, strftime('%Y%m', 'now', 'start of month', '-' || n || ' months'), v.base + (n * 7) % 13, round((v.base + (n * 7) % 13) * v.average, 2), 'N', 'BATCHUSER', strftime('%Y-%m-%d 00:00:00.000', 'now')
 FROM m, (SELECT '101' AS id, 40 AS base, 31.5 AS average UNION ALL SELECT '102', 85, 34.25 UNION ALL SELECT '103', 12, 58.4) v;
 
--- MONITORRESOURCE (and its types, dictionary MONITORRESOURCETYPE): the staff who make vendors' monitoring visits (040
--- Manage Monitoring Visits, 064 Schedule Monitoring Visit, through uspSecurityGetMonitorResources).
+-- MONITORRESOURCE (and its types, dictionary MONITORRESOURCETYPE: the three that 066 Add Monitoring Resource offers):
+-- the staff who make vendors' monitoring visits (040 Manage Monitoring Visits, 064 Schedule Monitoring Visit, through
+-- uspSecurityGetMonitorResources).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('MONITORRESOURCETYPE', 'S', 'State Staff', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('MONITORRESOURCETYPE', 'I', 'Individual', 2, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('MONITORRESOURCETYPE', 'G', 'Group or Outside Organization', 3, 'Y', 'Y', 'N');
 INSERT INTO MONITORRESOURCE (MONITORRESOURCEID, USERID, NAME, RESOURCETYPE, ISACTIVE, NODELETE) VALUES (1, 'clinic1', 'Clara Clinic', 'S', 'Y', 'N');
 INSERT INTO MONITORRESOURCE (MONITORRESOURCEID, USERID, NAME, RESOURCETYPE, ISACTIVE, NODELETE) VALUES (2, 'aide01', 'Ada Aide', 'S', 'Y', 'N');
 -- VENDORGEOGRAPHICALAREAMODE: vendors are placed in areas by ZIP code and county (0), not by custom areas (1).

@@ -350,7 +350,7 @@ Public Class frmMaintainMonitoringResources
         Try
             ' Update and Admin may add. Read may not.
             If Me.FormMode = DraleniaWin.FormModeTypeEnum.Update OrElse Me.FormMode = DraleniaWin.FormModeTypeEnum.Admin Then 'if this person can add then do all the rest.
-                oMonitorResourceAddNewForm = New frmMaintainMonitoringResourcesAddNew(Me.Icon, "Add Monitoring Resource", DraleniaWin.FormModeTypeEnum.Update, Me.StaffTable)  'this object is just a return object carrier
+                oMonitorResourceAddNewForm = New frmMaintainMonitoringResourcesAddNew(Me.Icon, "Add Monitoring Resource", DraleniaWin.FormModeTypeEnum.Add, Me.StaffTable)  'this object is just a return object carrier
                 ' MonitorResource is Nothing when the dialog is cancelled.
                 If (oMonitorResourceAddNewForm.ShowDialog() = Windows.Forms.DialogResult.OK) AndAlso (oMonitorResourceAddNewForm.MonitorResource IsNot Nothing) Then  'return object will be nothing if they cancel
                     InsertMonitorResource(oMonitorResourceAddNewForm.MonitorResource)
