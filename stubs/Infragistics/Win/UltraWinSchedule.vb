@@ -1032,6 +1032,12 @@ Namespace Infragistics.Win.UltraWinSchedule
             ApplyLook()
         End Sub
 
+        ''' <summary>A click on the months raises Click, as the real control does (Mono's MonthCalendar raises none).</summary>
+        Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+            MyBase.OnMouseUp(e)
+            If e.Button = MouseButtons.Left Then OnClick(e)
+        End Sub
+
         Protected Overrides Sub OnDateChanged(ByVal e As DateRangeEventArgs)
             MyBase.OnDateChanged(e)
             Dim first As DateTime = GetDisplayRange(True).Start
