@@ -1,0 +1,37 @@
+Imports System.IO
+Imports WIC.Reporting
+Imports WIC.Windows.Reporting
+
+''' <summary>
+''' Issue 51: the Group Class Roster (005 frmGenerateClassRoster) through its shipped stand-in definition, with the
+''' data and parameters the window hands it.
+''' </summary>
+Public Class H51Tests
+
+    ''' <summary>P8 clinic report list > Group Class Roster > a day's class > OK: the roster lists each enrolled participant.</summary>
+    <Fact>
+    Public Sub TheGroupClassRosterListsEachEnrolledParticipant()
+        Dim enrolled As New WIC.Calendar.ClassEnrollmentReportListItems()
+        For Each name In {"Rivera:Ana", "Moss:Lee"}
+            Dim item As New WIC.Calendar.ClassEnrollmentReportListItem()
+            item.LastName = name.Split(":"c)(0) : item.FirstName = name.Split(":"c)(1)
+            item.ClassScheduleId = 5102 : item.ClassTopic = "Healthy eating" : item.ClassDate = #12/18/2026#
+            enrolled.Add(item)
+        Next
+        Dim parameters() As IReportParameter = {New ReportParameter("RPTHEADING", "Test State WIC Program"), New ReportParameter("RPTSUBNAME", "Group Class Roster Report"),
+                                                New ReportParameter("RPTPERIOD", "12/18/2026"), New ReportParameter("USERNAME", "Clara Clinic"),
+                                                New ReportParameter("RPTID", "Clinic_GroupClassRoster"), New ReportParameter("INCLUDEGRANTEES", "0")}
+        Dim definition As New WIC.Windows.Calendar.GroupClassRosterReportDefinition(enrolled, parameters)
+        definition.ReportPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Reports", "GroupClassRoster.rpt")
+        Dim output As String = Path.Combine(Path.GetTempPath(), "wic-roster-" & Guid.NewGuid().ToString("N") & ".pdf")
+
+        Call New ReportEngine().CreateReport(definition, New PDFOutputSettings(output))
+
+        Dim text As String = File.ReadAllText(output)
+        Assert.Contains("RPTPERIOD: 12/18/2026", text)
+        Assert.Contains("Ana Rivera", text)
+        Assert.Contains("Lee Moss", text)
+        File.Delete(output)
+    End Sub
+
+End Class
