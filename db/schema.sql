@@ -2327,22 +2327,6 @@ CREATE TABLE V_MIGRANT_ENROLLMENT (
     ParticipationCYM int NULL
 );
 
--- V_MONTHLY_TERMINATION_DETAIL (a view in the product; a table here): Mapping/MonthlyTerminationDetailListItemMapping.vb
-CREATE TABLE V_MONTHLY_TERMINATION_DETAIL (
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    TERMREASON varchar(1) NULL,
-    TERMREASONDESC varchar(135) NULL,
-    REPORTEDCYM varchar(6) NULL,
-    FIRSTNAME varchar(20) NULL,
-    LASTNAME varchar(25) NULL,
-    STATEWICID varchar(8) NULL,
-    CERTWICSTATUS varchar(1) NULL,
-    CERTTERMDATE datetime NULL,
-    ServiceSiteName varchar(50) NULL,
-    Name varchar(50) NULL
-);
-
 -- V_MONTHLY_TERMINATION_SUMMARY (a view in the product; a table here): Mapping/MonthlyTerminationSummaryListItemMapping.vb
 CREATE TABLE V_MONTHLY_TERMINATION_SUMMARY (
     AGENCYID varchar(3) NULL,
@@ -2393,24 +2377,6 @@ CREATE TABLE V_NON_PARTICIPATION_REASON (
     INFANTS int NULL,
     CHILDREN int NULL,
     CERTTERMDATE datetime NULL
-);
-
--- V_NUTRITION_CONTACTS (a view in the product; a table here): Mapping/NutritionContactReportListItemMapping.vb
-CREATE TABLE V_NUTRITION_CONTACTS (
-    AGENCYID varchar(3) NULL,
-    AGENCYNAME varchar(50) NULL,
-    SERVICESITEID varchar(3) NULL,
-    SERVICESITENAME varchar(50) NULL,
-    EDUCATIONCONTACTTYPE varchar(34) NULL,
-    CountPrenatalWomenTrimester1 int NULL,
-    CountPrenatalWomenTrimester2 int NULL,
-    CountPrenatalWomenTrimester3 int NULL,
-    CountNonBreastFed int NULL,
-    CountBreastFed int NULL,
-    CountInFants int NULL,
-    CountChildren int NULL,
-    SortCode int NULL,
-    CERTENDDATE datetime NULL
 );
 
 -- V_PARTICIPANTS_FI_ISSUED (a view in the product; a table here): Mapping/ParticipantIssuedFIListItemMapping.vb
@@ -7919,6 +7885,49 @@ CREATE TABLE WAITINGLIST (
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (STATEWICID, ADDEDDATE)
 );
+
+-- V_MONTHLY_TERMINATION_DETAIL: the Monthly Termination report's detail (044 CaseLoadManager.GetMonthlyTerminationDetailItems,
+-- by agency, clinic and REPORTEDCYM, the yyyyMM of the termination): each terminated certification (CERTCONTACT with a
+-- termination reason other than '0') with its member's name, its reason's description (dictionary TERMREASON) and its
+-- agency's and clinic's names, as the summary (GetMonthlyTerminationSummaryItems) counts them.
+CREATE VIEW V_MONTHLY_TERMINATION_DETAIL AS
+SELECT c.AGENCYID, c.SERVICESITEID, c.CERTTERMREASON AS TERMREASON, IFNULL(r.DESCRIPTION, 'Unknown') AS TERMREASONDESC,
+       strftime('%Y%m', c.CERTTERMDATE) AS REPORTEDCYM, m.FIRSTNAME, m.LASTNAME, c.STATEWICID, c.CERTWICSTATUS, c.CERTTERMDATE,
+       ss.SERVICESITENAME AS ServiceSiteName, a.NAME AS Name
+FROM CERTCONTACT c
+JOIN AGENCY a ON a.AGENCYID = c.AGENCYID
+JOIN SERVICESITE ss ON ss.AGENCYID = c.AGENCYID AND ss.SERVICESITEID = c.SERVICESITEID
+LEFT JOIN REFERENCEDICTIONARY r ON r.CATEGORY = 'TERMREASON' AND r.EXTERNALID = c.CERTTERMREASON
+JOIN MEMBER m ON m.STATEWICID = c.STATEWICID
+WHERE c.CERTTERMDATE IS NOT NULL AND c.CERTTERMREASON <> '0';
+
+-- V_NUTRITION_CONTACTS: the Nutrition Education Contacts report (044 CaseLoadManager.GetNutritionContactReportItems, by
+-- agency, clinic and CERTENDDATE in the half year): each nutrition education contact (EDUCATIONCONTACT) with its member's
+-- agency and clinic, its contact type's description (dictionary NETYPE; SortCode the type's code) and the end date of
+-- the certification it was given in (CERTCONTACT of its CERTSTARTDATE), counted (1) under the member's WIC status of the
+-- contact, a pregnant woman's by her trimester at the contact (weeks since her last menstrual period, else 40 less the
+-- weeks to the expected delivery: up to 13, 14 to 27, 28 on).
+CREATE VIEW V_NUTRITION_CONTACTS AS
+SELECT n.AGENCYID, n.AGENCYNAME, n.SERVICESITEID, n.SERVICESITENAME, n.EDUCATIONCONTACTTYPE,
+       CASE WHEN n.WICSTATUS = 'P' AND n.WEEKS < 14 THEN 1 ELSE 0 END AS CountPrenatalWomenTrimester1,
+       CASE WHEN n.WICSTATUS = 'P' AND n.WEEKS >= 14 AND n.WEEKS < 28 THEN 1 ELSE 0 END AS CountPrenatalWomenTrimester2,
+       CASE WHEN n.WICSTATUS = 'P' AND n.WEEKS >= 28 THEN 1 ELSE 0 END AS CountPrenatalWomenTrimester3,
+       CASE WHEN n.WICSTATUS = 'N' THEN 1 ELSE 0 END AS CountNonBreastFed, CASE WHEN n.WICSTATUS = 'B' THEN 1 ELSE 0 END AS CountBreastFed,
+       CASE WHEN n.WICSTATUS = 'I' THEN 1 ELSE 0 END AS CountInFants, CASE WHEN n.WICSTATUS = 'C' THEN 1 ELSE 0 END AS CountChildren,
+       n.SortCode, n.CERTENDDATE
+FROM (SELECT m.AGENCYID, a.NAME AS AGENCYNAME, m.SERVICESITEID, ss.SERVICESITENAME, IFNULL(t.DESCRIPTION, ec.CONTACTTYPE) AS EDUCATIONCONTACTTYPE,
+             CAST(ec.CONTACTTYPE AS int) AS SortCode, c.CERTENDDATE, IFNULL(ec.WICSTATUS, m.WICSTATUS) AS WICSTATUS,
+             (SELECT CASE WHEN p.LMPSTART IS NOT NULL THEN (julianday(ec.CONTACTDATE) - julianday(p.LMPSTART)) / 7
+                          ELSE 40 - (julianday(p.EXPDELIVDATE) - julianday(ec.CONTACTDATE)) / 7 END
+              FROM PREGNANCY p WHERE p.STATEWICID = ec.STATEWICID AND p.PREGRCDDATE <= ec.CONTACTDATE
+              ORDER BY p.PREGRCDDATE DESC LIMIT 1) AS WEEKS
+      FROM EDUCATIONCONTACT ec
+      JOIN MEMBER m ON m.STATEWICID = ec.STATEWICID
+      JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+      JOIN SERVICESITE ss ON ss.AGENCYID = m.AGENCYID AND ss.SERVICESITEID = m.SERVICESITEID
+      JOIN CERTCONTACT c ON c.STATEWICID = ec.STATEWICID AND c.CERTSTARTDATE = ec.CERTSTARTDATE
+      LEFT JOIN REFERENCEDICTIONARY t ON t.CATEGORY = 'NETYPE' AND t.EXTERNALID = ec.CONTACTTYPE
+      WHERE IFNULL(ec.NOSHOW, 'N') <> 'Y' AND IFNULL(ec.REFUSED, 'N') <> 'Y') n;
 
 -- WLELIGIBILITYCRITERIA: Mapping/WaitingListEligibilityCriteriaMapping.vb
 CREATE TABLE WLELIGIBILITYCRITERIA (
