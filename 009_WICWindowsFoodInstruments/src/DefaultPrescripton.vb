@@ -773,7 +773,7 @@ Public Class DefaultPrescripton
         ' The end date is exclusive here, while AddChildPackgeForInfants accepts a first birthday
         ' equal to the certification end date.
         If hbdPlus > mParticipant.Certification.StartDate AndAlso hbdPlus < certEndDate Then
-            Dim removedFormula As Nullable(Of Boolean)
+            Dim removedFormula As Nullable(Of Boolean) = False
             Dim ci As New CalculatorInputData(mParticipant, hbdPlus, Nothing, Nothing)
             Dim maximized As Boolean = False
 

@@ -15,6 +15,7 @@ Public Class ctlFoodPrescription
     Private mShowPreviousPrescriptions As Boolean = True
     Private mIsComplianceBuy As Boolean
     Private mFirstDateToUse As Date = Date.Today
+    Private mDefaults As DefaultPrescripton
 
     Public Sub New()
         MyBase.New()
@@ -123,9 +124,11 @@ Public Class ctlFoodPrescription
     ''' user cancels choosing the default.
     ''' </summary>
     Private Function NewPrescription() As FoodPrescription
+        mDefaults = Nothing
         If mIsComplianceBuy OrElse mParticipant.FoodPrescriptions Is Nothing OrElse mParticipant.FoodPrescriptions.Count = 0 Then
             Dim defaults As New DefaultPrescripton(mParticipant, mFirstDateToUse, AddPrescriptionTitle, mIsComplianceBuy, Mode = ModeEnum.CertGuidedScript)
             If defaults.DialogCanceled Then Return Nothing
+            mDefaults = defaults
             Dim prescription As FoodPrescription = defaults.GetPrescriptionForThisDate(mFirstDateToUse)
             If prescription Is Nothing AndAlso defaults.FoodPrescriptions.Count > 0 Then prescription = defaults.FoodPrescriptions(0)
             If prescription IsNot Nothing Then Return prescription
@@ -146,6 +149,13 @@ Public Class ctlFoodPrescription
                     mParticipant.FoodPrescriptions = New FoodPrescriptions
                     mParticipant.FoodPrescriptions.Add(prescriptionForm.FoodPrescription)
                 Else
+                    ' The later prescriptions the default made in a certification (an infant's next age
+                    ' categories, a child's next birthday) are saved with the one the window saved.
+                    If addMode AndAlso mDefaults IsNot Nothing Then
+                        For Each later As FoodPrescription In mDefaults.FoodPrescriptions
+                            If later IsNot prescription AndAlso later.FoodPrescriptionItems.Count > 0 Then WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent().SaveFoodPrescription(later)
+                        Next
+                    End If
                     mParticipant.FoodPrescriptions = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent().GetFoodPrescriptions(mParticipant.StateWicId, Date.Today, mParticipant.Member.DateOfBirth)
                 End If
                 LoadPrescriptions()
