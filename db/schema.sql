@@ -7836,21 +7836,20 @@ JOIN REFERRALCONTACT c ON c.STATEWICID = i.STATEWICID AND c.REFERRALDATE = i.REF
 LEFT JOIN V_REFERRAL_ITEMS r ON r.ProgramLevel = i.STATELOCAL AND r.OrganizationId = i.ORGANIZATIONID
      AND (CASE i.STATELOCAL WHEN 'S' THEN r.StateProgramId WHEN 'A' THEN r.AgencyProgramId ELSE r.ClinicProgramId END) = i.PROGRAMID;
 
--- V_REFRRAL (a view in the product; a table here): Mapping/Mappings.2.vb
-CREATE TABLE V_REFRRAL (
-    StateWicId varchar(8) NULL,
-    ReferralDate datetime NULL,
-    AGENCYID varchar(3) NULL,
-    AGENCYNAME varchar(50) NULL,
-    SERVICESITEID varchar(3) NULL,
-    STATELOCAL varchar(1) NULL,
-    ProgramId int NOT NULL,
-    STATEPROGRAM varchar(80) NULL,
-    CLINICPROGRAM varchar(80) NULL,
-    AGENCYPROGRAM varchar(80) NULL,
-    SERVICESITENAME varchar(50) NULL,
-    PRIMARY KEY (ProgramId)
-);
+-- V_REFRRAL: Mapping/Mappings.2.vb (the Referrals from WIC to Outside Agencies report, 055 ParticipantManager.GetReferrals,
+-- which filters it by the agency, clinics and dates picked): each program a referral contact names, with the contact's
+-- agency and clinic and the name of the program at its level (state, agency or clinic).
+CREATE VIEW V_REFRRAL AS
+SELECT c.STATEWICID AS StateWicId, c.REFERRALDATE AS ReferralDate, c.AGENCYID AS AGENCYID, a.NAME AS AGENCYNAME,
+       c.SERVICESITEID AS SERVICESITEID, i.STATELOCAL AS STATELOCAL, i.PROGRAMID AS ProgramId, sp.NAME AS STATEPROGRAM,
+       cp.NAME AS CLINICPROGRAM, ap.NAME AS AGENCYPROGRAM, s.SERVICESITENAME AS SERVICESITENAME
+FROM REFERRALCONTACTITEM i
+JOIN REFERRALCONTACT c ON c.STATEWICID = i.STATEWICID AND c.REFERRALDATE = i.REFERRALDATE
+LEFT JOIN AGENCY a ON a.AGENCYID = c.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = c.AGENCYID AND s.SERVICESITEID = c.SERVICESITEID
+LEFT JOIN STATEPROGRAM sp ON i.STATELOCAL = 'S' AND sp.STATEPROGRAMID = i.PROGRAMID
+LEFT JOIN AGENCYPROGRAM ap ON i.STATELOCAL = 'A' AND ap.AGENCYPROGRAMID = i.PROGRAMID
+LEFT JOIN CLINICPROGRAM cp ON i.STATELOCAL = 'C' AND cp.CLINICPROGRAMID = i.PROGRAMID;
 
 -- V_TERMINATION_NOTICES (a view in the product; a table here): Mapping/TerminationNoticeMapping.vb
 CREATE TABLE V_TERMINATION_NOTICES (

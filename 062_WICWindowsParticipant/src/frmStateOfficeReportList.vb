@@ -591,36 +591,15 @@ Partial Public Class frmStateOfficeReportList
     End Function
 
     ''' <summary>
-    ''' The referrals made from WIC to outside agencies, for the agency's clinics and dates chosen.
+    ''' The referrals made from WIC to outside agencies, for the agency and clinics picked in the
+    ''' central-admin agency dialog (mAgencyID is the state office's own agency here).
     ''' </summary>
     Private Sub GenerateReferralReport()
-        Dim reportDialog As New frmReportDialogWithDateRange()
-        reportDialog.ShowAvailableClinics = True
-        reportDialog.ShowNoticeType = False
-        reportDialog.Text = "Generate Referrals Report"
-        reportDialog.CheckFromDateGreaterThanToday = True
-        reportDialog.CheckToDateGreaterThanToday = True
-        reportDialog.CtlAvailableClinics.LoadLocalClinics(mAgencyID)
+        Dim reportDialog As New frmAgencyReportDialog()
         Try
-            If reportDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim clinics As String() = reportDialog.SelectedClinicIds.Split(","c)
-                Dim items As WIC.Participant.ReferralContactReportListItems = ServiceAgents.Instance.ParticipantServicesAgent.GetReferrals(mAgencyID, clinics, reportDialog.StartDate, reportDialog.EndDate)
-                Dim reportParams As WIC.Reporting.ReportParameter() = New WIC.Reporting.ReportParameter() { _
-                    New WIC.Reporting.ReportParameter("parReportHeading", "Referrals From WIC To Outside Agencies"), _
-                    New WIC.Reporting.ReportParameter("parReportSubHeading", reportDialog.StartDate.ToString("MM/dd/yyyy") & " - " & reportDialog.EndDate.ToString("MM/dd/yyyy")), _
-                    New WIC.Reporting.ReportParameter("parSystemName", System.Environment.MachineName), _
-                    New WIC.Reporting.ReportParameter("parUserName", mUserName), _
-                    New WIC.Reporting.ReportParameter("parAgency", mAgencyID & " - " & GetAgencyName(mAgencyID))}
-                Dim definition As New ReferralReportDefinition(items, reportParams, ApplicationMode.amStateOffice)
-                Select Case reportDialog.ReportDestination
-                    Case WIC.Reporting.OutputDestination.Printer
-                        ReportManager.SendReportToPrinter(definition, WIC.Shared.Settings.PrinterType.Report, 1, WIC.Reporting.PaperOrientation.Portrait, WIC.Reporting.DuplexSetting.Simplex)
-                    Case WIC.Reporting.OutputDestination.File
-                        ReportManager.SendReportToFile(definition, WIC.Reporting.OutputFileFormat.PDF, Nothing)
-                    Case Else
-                        ReportManager.SendReportToViewer(definition, WIC.Shared.Settings.PrinterType.Report, 1, WIC.Reporting.PaperOrientation.Portrait, False)
-                End Select
-            End If
+            reportDialog.ReportType = WIC.Participant.CentralAdminReportTypeEnum.ctWicReferral
+            reportDialog.Text = ReferraltoOutsideAgencyDialogTitle
+            reportDialog.ShowDialog()
         Finally
             reportDialog.Dispose()
         End Try

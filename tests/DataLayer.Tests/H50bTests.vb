@@ -1,0 +1,31 @@
+''' <summary>
+''' Issue 50 (h50b): jobs walked at the state office and the online North Clinic, through the web services stand-in as
+''' their windows ask.
+''' </summary>
+Public Class H50bTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+        WIC.ServiceAgents.ServiceInstance.ParticipantServices().Url = mServices.Url & "Wic.Services/ParticipantServices.asmx"
+    End Sub
+
+    ''' <summary>
+    ''' Referrals from WIC to Outside Agencies at the state office: the agency picked in its agency dialog (010) finds
+    ''' the referral made at its North Clinic; the state office's own agency (000, what the list sent) finds none.
+    ''' </summary>
+    <Fact>
+    Public Sub TheReferralReportListsTheReferralsOfTheAgencyPicked()
+        Dim helper = mServices.NewCentralHelper()
+        helper.ExecuteNonQuery("INSERT INTO REFERRALCONTACT (STATEWICID, REFERRALDATE, AGENCYID, SERVICESITEID) VALUES ('R5000001', '" & Today.ToString("yyyy-MM-dd") & " 00:00:00.000', '010', '012')")
+        helper.ExecuteNonQuery("INSERT INTO REFERRALCONTACTITEM (STATEWICID, REFERRALDATE, STATELOCAL, PROGRAMID, ORGANIZATIONID) VALUES ('R5000001', '" & Today.ToString("yyyy-MM-dd") & " 00:00:00.000', 'S', 2, NULL)")
+        Dim agent = WIC.ServiceAgents.Instance.ParticipantServicesAgent()
+        Dim items = agent.GetReferrals("010", {"011", "012"}, Today.AddDays(-1), Today)
+        Assert.Equal({"R5000001:Central Agency:North Clinic:Food bank"}, items.Cast(Of WIC.Participant.ReferralContactReportListItem)().Select(Function(i) i.StateWicId & ":" & i.AgencyName & ":" & i.ServiceSiteName & ":" & i.StateProgram))
+        Assert.Empty(agent.GetReferrals("000", {"011", "012"}, Today.AddDays(-1), Today).Cast(Of Object)())
+    End Sub
+
+End Class
