@@ -28,4 +28,20 @@ Public Class H50bTests
         Assert.Empty(agent.GetReferrals("000", {"011", "012"}, Today.AddDays(-1), Today).Cast(Of Object)())
     End Sub
 
+    ''' <summary>
+    ''' Send Form Letters, a custom letter to a vendor by e-mail (064 frmVendorLetterGenerationCustom): the vendor agent
+    ''' asks the web services whether the e-mail server answers before it submits the mail; a server listening answers.
+    ''' </summary>
+    <Fact>
+    Public Sub TheEmailServerListeningIsAvailableToTheVendorLetters()
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        server.Start()
+        Try
+            WIC.ServiceAgents.ServiceInstance.VendorServices().Url = mServices.Url & "Wic.Services/VendorServices.asmx"
+            Assert.True(WIC.ServiceAgents.Instance.VendorServicesAgent().IsEmailServerAvailable("127.0.0.1", CType(server.LocalEndpoint, Net.IPEndPoint).Port.ToString()))
+        Finally
+            server.Stop()
+        End Try
+    End Sub
+
 End Class
