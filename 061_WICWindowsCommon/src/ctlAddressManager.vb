@@ -108,8 +108,9 @@ Public NotInheritable Class ctlAddressManager
                 End If
             End If
             ' The text bindings for the address lines and ZIP are added once. Later
-            ' assignments only refresh the working table behind them.
-            If Not Me.BindingContext.Contains(Me.mWorkingTable) Then
+            ' assignments only refresh the working table behind them. (Asked of the box itself: Mono makes the
+            ' working table's manager as soon as DisplayType binds the state and city to it, so the context held it.)
+            If txtAddress1.DataBindings("Text") Is Nothing Then
                 For j As Integer = 0 To Me.mWorkingTable.Columns.Count - 1
                     Select Case j
                         Case Me.mWorkingTable.Address1Column.Ordinal

@@ -44,4 +44,15 @@ Public Class H50bTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The vendor folder's address manager, Lookup (061 frmAddressLookup): the addresses kept whose line holds what was
+    ''' typed, with their id, which the address edited takes to share the address picked.
+    ''' </summary>
+    <Fact>
+    Public Sub TheAddressLookupListsTheAddressesKeptThatMatch()
+        WIC.ServiceAgents.ServiceInstance.SystemServices().Url = mServices.Url & "Wic.Services/SystemService.asmx"
+        Dim found = CType(WIC.Common.Utilities.FromXMLToObject(WIC.ServiceAgents.ServiceInstance.SystemServices().LookupAddress("Main", "", "", "", ""), GetType(DataSet)), DataSet)
+        Assert.Equal({"1:20 Main Street:99002", "2:45 Main Street:99002"}, found.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) r("AddressID") & ":" & r("Address1") & ":" & CStr(r("ZIPCode")).Substring(0, 5)))
+    End Sub
+
 End Class

@@ -485,6 +485,13 @@ Namespace Infragistics.Win.UltraWinGrid
             RaiseEvent AfterExitEditMode(Me, EventArgs.Empty)
         End Sub
 
+        ''' <summary>Leaving the grid commits its pending edits to the data source, as the update modes on lost focus
+        ''' (the default) do: a box ticked or cleared is in the rows that the window then reads.</summary>
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            MyBase.OnLeave(e)
+            If UpdateMode = UpdateMode.OnRowChangeOrLostFocus OrElse UpdateMode = UpdateMode.OnCellChangeOrLostFocus Then CommitPending()
+        End Sub
+
         Protected Overrides Sub OnCurrentCellDirtyStateChanged(ByVal e As EventArgs)
             MyBase.OnCurrentCellDirtyStateChanged(e)
             Dim cell As UltraGridCell = ActiveCell
