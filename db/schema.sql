@@ -1886,7 +1886,7 @@ CREATE TABLE V_CASELOAD_ASSIGNED_COMP_ENROLLED (
     PRIORITY int NULL,
     PRIORITYDESC int NULL,
     CLCOUNT int NULL,
-    PARTICIPATIONCYM decimal(18,2) NULL
+    PARTICIPATIONCYM int NULL
 );
 
 -- V_CASELOAD_ASSIGNED_COMP_REPORTED (a view in the product; a table here): Mapping/CaseloadAssignedCompReportedListItemMapping.vb
@@ -1906,7 +1906,7 @@ CREATE TABLE V_CASELOAD_ASSIGNED_COMP_REPORTED (
     PRIORITY int NULL,
     PRIORITYDESC int NULL,
     CLCOUNT int NULL,
-    PARTICIPATIONCYM decimal(18,2) NULL
+    PARTICIPATIONCYM int NULL
 );
 
 -- V_CLINIC_WICSTATUS_BASE_CASELOAD: 044 Mapping/ClinicCaseLoadListItemMapping.vb (ParticipantManager.GetClinicCaseLoadListItems,

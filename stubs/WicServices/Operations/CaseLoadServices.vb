@@ -5,8 +5,8 @@
 ' ReportedParticipationVersusCaseloadAssigned, CaseloadAssignedCompEnroll; the report list's caseload, enrollment,
 ' participation and redemption reports: RPTRdmdRptdOutreach, RdmdParticipationHiRiskPriorityGoal, CaseloadProjection,
 ' EnrolleesByAgeRace, EnrollmentMonthly, ... UnduplicatedRedemptionMonthly), each given what the caller sends (the window's
-' agency, state or all as the class's own report-by numbers where it has them: EnrolleesByAgeRace; the state as
-' EnrollmentMonthly's statewide rows, AllAgencies).
+' agency, state or all as the class's own report-by numbers where it has them: EnrolleesByAgeRace, ParticipantProcessingStats
+' (clinic, agency, state as 0, 1, 2); the state as EnrollmentMonthly's statewide rows, AllAgencies).
 
 Imports WIC.CaseloadMgmt
 
@@ -83,7 +83,7 @@ Namespace Global.WicServicesStandIn.Operations
         End Function
 
         Public Function GetParticipationProcStatsReportData(ByVal selectedYearMonth As String, ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedAgencyId As String, ByVal selectedServiceSiteId As String, ByVal reportBY As WIC.Common.StateOfficeReportEnum) As WIC.Reporting.ReportData
-            Return New ParticipantProcessingStats() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .SelectedAgencyId = selectedAgencyId, .SelectedServiceSiteId = selectedServiceSiteId, .ReportBy = reportBY}.GetReportData()
+            Return New ParticipantProcessingStats() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = selectedYearMonth, .SelectedAgencyId = selectedAgencyId, .SelectedServiceSiteId = selectedServiceSiteId, .ReportBy = If(reportBY = WIC.Common.StateOfficeReportEnum.Clinic, 0, If(reportBY = WIC.Common.StateOfficeReportEnum.Agency, 1, If(reportBY = WIC.Common.StateOfficeReportEnum.State, 2, reportBY)))}.GetReportData()
         End Function
 
         Public Function GetRdmdFIExpendituresReportData(ByVal selectedYearMonth As String, ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedAgencyId As String, ByVal reportBY As WIC.Common.StateOfficeReportEnum) As WIC.Reporting.ReportData
