@@ -7836,21 +7836,25 @@ JOIN REFERRALCONTACT c ON c.STATEWICID = i.STATEWICID AND c.REFERRALDATE = i.REF
 LEFT JOIN V_REFERRAL_ITEMS r ON r.ProgramLevel = i.STATELOCAL AND r.OrganizationId = i.ORGANIZATIONID
      AND (CASE i.STATELOCAL WHEN 'S' THEN r.StateProgramId WHEN 'A' THEN r.AgencyProgramId ELSE r.ClinicProgramId END) = i.PROGRAMID;
 
--- V_REFRRAL (a view in the product; a table here): Mapping/Mappings.2.vb
-CREATE TABLE V_REFRRAL (
-    StateWicId varchar(8) NULL,
-    ReferralDate datetime NULL,
-    AGENCYID varchar(3) NULL,
-    AGENCYNAME varchar(50) NULL,
-    SERVICESITEID varchar(3) NULL,
-    STATELOCAL varchar(1) NULL,
-    ProgramId int NOT NULL,
-    STATEPROGRAM varchar(80) NULL,
-    CLINICPROGRAM varchar(80) NULL,
-    AGENCYPROGRAM varchar(80) NULL,
-    SERVICESITENAME varchar(50) NULL,
-    PRIMARY KEY (ProgramId)
-);
+-- V_REFRRAL: Mapping/Mappings.2.vb (ParticipantManager.GetReferrals: the state office report list's Referrals from WIC to
+-- Outside Agencies, by agency, clinics and referral dates). In the product a view: each program a referral contact of
+-- the folder's Referrals tab names (REFERRALCONTACTITEM), with the agency and clinic the contact was made at and the
+-- program's name at its level and the levels above it (a clinic program's state program is its agency program's).
+CREATE VIEW V_REFRRAL AS
+SELECT i.STATEWICID AS StateWicId, i.REFERRALDATE AS ReferralDate, c.AGENCYID AS AGENCYID, a.NAME AS AGENCYNAME,
+       c.SERVICESITEID AS SERVICESITEID, i.STATELOCAL AS STATELOCAL, i.PROGRAMID AS ProgramId,
+       COALESCE(sp.NAME, asp.NAME, csp.NAME) AS STATEPROGRAM, cp.NAME AS CLINICPROGRAM, COALESCE(ap.NAME, cap.NAME) AS AGENCYPROGRAM,
+       ss.SERVICESITENAME AS SERVICESITENAME
+FROM REFERRALCONTACTITEM i
+JOIN REFERRALCONTACT c ON c.STATEWICID = i.STATEWICID AND c.REFERRALDATE = i.REFERRALDATE
+LEFT JOIN AGENCY a ON a.AGENCYID = c.AGENCYID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = c.AGENCYID AND ss.SERVICESITEID = c.SERVICESITEID
+LEFT JOIN STATEPROGRAM sp ON i.STATELOCAL = 'S' AND sp.STATEPROGRAMID = i.PROGRAMID
+LEFT JOIN AGENCYPROGRAM ap ON i.STATELOCAL = 'A' AND ap.AGENCYPROGRAMID = i.PROGRAMID
+LEFT JOIN STATEPROGRAM asp ON asp.STATEPROGRAMID = ap.STATEPROGRAMID
+LEFT JOIN CLINICPROGRAM cp ON i.STATELOCAL = 'C' AND cp.CLINICPROGRAMID = i.PROGRAMID
+LEFT JOIN AGENCYPROGRAM cap ON cap.AGENCYPROGRAMID = cp.AGENCYPROGRAMID
+LEFT JOIN STATEPROGRAM csp ON csp.STATEPROGRAMID = cap.STATEPROGRAMID;
 
 -- V_TERMINATION_NOTICES (a view in the product; a table here): Mapping/TerminationNoticeMapping.vb
 CREATE TABLE V_TERMINATION_NOTICES (
