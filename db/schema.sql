@@ -1886,7 +1886,7 @@ CREATE TABLE V_CASELOAD_ASSIGNED_COMP_ENROLLED (
     PRIORITY int NULL,
     PRIORITYDESC int NULL,
     CLCOUNT int NULL,
-    PARTICIPATIONCYM decimal(18,2) NULL
+    PARTICIPATIONCYM int NULL
 );
 
 -- V_CASELOAD_ASSIGNED_COMP_REPORTED (a view in the product; a table here): Mapping/CaseloadAssignedCompReportedListItemMapping.vb
@@ -1906,7 +1906,7 @@ CREATE TABLE V_CASELOAD_ASSIGNED_COMP_REPORTED (
     PRIORITY int NULL,
     PRIORITYDESC int NULL,
     CLCOUNT int NULL,
-    PARTICIPATIONCYM decimal(18,2) NULL
+    PARTICIPATIONCYM int NULL
 );
 
 -- V_CLINIC_WICSTATUS_BASE_CASELOAD: 044 Mapping/ClinicCaseLoadListItemMapping.vb (ParticipantManager.GetClinicCaseLoadListItems,
@@ -7802,20 +7802,25 @@ JOIN REFERRALCONTACT c ON c.STATEWICID = i.STATEWICID AND c.REFERRALDATE = i.REF
 LEFT JOIN V_REFERRAL_ITEMS r ON r.ProgramLevel = i.STATELOCAL AND r.OrganizationId = i.ORGANIZATIONID
      AND (CASE i.STATELOCAL WHEN 'S' THEN r.StateProgramId WHEN 'A' THEN r.AgencyProgramId ELSE r.ClinicProgramId END) = i.PROGRAMID;
 
--- V_REFRRAL: Mapping/Mappings.2.vb (the Referrals from WIC to Outside Agencies report, 055 ParticipantManager.GetReferrals,
--- which filters it by the agency, clinics and dates picked): each program a referral contact names, with the contact's
--- agency and clinic and the name of the program at its level (state, agency or clinic).
+-- V_REFRRAL: Mapping/Mappings.2.vb (ParticipantManager.GetReferrals: the state office report list's Referrals from WIC to
+-- Outside Agencies, by agency, clinics and referral dates): each program a referral contact of
+-- the folder's Referrals tab names (REFERRALCONTACTITEM), with the agency and clinic the contact was made at and the
+-- program's name at its level and the levels above it (a clinic program's state program is its agency program's).
 CREATE VIEW V_REFRRAL AS
-SELECT c.STATEWICID AS StateWicId, c.REFERRALDATE AS ReferralDate, c.AGENCYID AS AGENCYID, a.NAME AS AGENCYNAME,
-       c.SERVICESITEID AS SERVICESITEID, i.STATELOCAL AS STATELOCAL, i.PROGRAMID AS ProgramId, sp.NAME AS STATEPROGRAM,
-       cp.NAME AS CLINICPROGRAM, ap.NAME AS AGENCYPROGRAM, s.SERVICESITENAME AS SERVICESITENAME
+SELECT i.STATEWICID AS StateWicId, i.REFERRALDATE AS ReferralDate, c.AGENCYID AS AGENCYID, a.NAME AS AGENCYNAME,
+       c.SERVICESITEID AS SERVICESITEID, i.STATELOCAL AS STATELOCAL, i.PROGRAMID AS ProgramId,
+       COALESCE(sp.NAME, asp.NAME, csp.NAME) AS STATEPROGRAM, cp.NAME AS CLINICPROGRAM, COALESCE(ap.NAME, cap.NAME) AS AGENCYPROGRAM,
+       ss.SERVICESITENAME AS SERVICESITENAME
 FROM REFERRALCONTACTITEM i
 JOIN REFERRALCONTACT c ON c.STATEWICID = i.STATEWICID AND c.REFERRALDATE = i.REFERRALDATE
 LEFT JOIN AGENCY a ON a.AGENCYID = c.AGENCYID
-LEFT JOIN SERVICESITE s ON s.AGENCYID = c.AGENCYID AND s.SERVICESITEID = c.SERVICESITEID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = c.AGENCYID AND ss.SERVICESITEID = c.SERVICESITEID
 LEFT JOIN STATEPROGRAM sp ON i.STATELOCAL = 'S' AND sp.STATEPROGRAMID = i.PROGRAMID
 LEFT JOIN AGENCYPROGRAM ap ON i.STATELOCAL = 'A' AND ap.AGENCYPROGRAMID = i.PROGRAMID
-LEFT JOIN CLINICPROGRAM cp ON i.STATELOCAL = 'C' AND cp.CLINICPROGRAMID = i.PROGRAMID;
+LEFT JOIN STATEPROGRAM asp ON asp.STATEPROGRAMID = ap.STATEPROGRAMID
+LEFT JOIN CLINICPROGRAM cp ON i.STATELOCAL = 'C' AND cp.CLINICPROGRAMID = i.PROGRAMID
+LEFT JOIN AGENCYPROGRAM cap ON cap.AGENCYPROGRAMID = cp.AGENCYPROGRAMID
+LEFT JOIN STATEPROGRAM csp ON csp.STATEPROGRAMID = cap.STATEPROGRAMID;
 
 -- V_TERMINATION_NOTICES (a view in the product; a table here): Mapping/TerminationNoticeMapping.vb
 CREATE TABLE V_TERMINATION_NOTICES (
