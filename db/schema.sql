@@ -1423,28 +1423,6 @@ CREATE TABLE V_ClassEnrollments (
     PRIMARY KEY (ClassScheduleId, StateWicId)
 );
 
--- V_CLASSSCHEDULES (a view in the product; a table here): WIC/Calendar/Mapping/ClassScheduleListItemMapping.vb
-CREATE TABLE V_CLASSSCHEDULES (
-    ClassScheduleId int NULL,
-    EnrollmentID int NULL,
-    AgencyID varchar(3) NULL,
-    ServiceSiteID varchar(3) NULL,
-    HouseholdId varchar(8) NULL,
-    MemberName varchar(25) NULL,
-    ClassDate datetime NULL,
-    ClassTime varchar(4) NULL,
-    Topic varchar(50) NULL,
-    Resource varchar(50) NULL,
-    Language varchar(135) NULL,
-    DURATION int NULL,
-    SEATAVAILABLE int NULL,
-    SEATSFILLED int NULL,
-    APPOINTMENTRESOURCEID int NULL,
-    CLASSTYPEID int NULL,
-    STATEWICID varchar(3) NULL,
-    LanguagePreferred varchar(2) NULL
-);
-
 -- V_CLASS_ATTENDANCE (a view in the product; a table here): WIC/Calendar/Mapping/ClassAttendanceListItemMapping.vb
 CREATE TABLE V_CLASS_ATTENDANCE (
     AgencyId varchar(3) NULL,
@@ -12528,6 +12506,25 @@ FROM sqlite_master m, pragma_table_info(m.name) c WHERE m.type = 'table';
 
 CREATE VIEW systypes AS
 SELECT DISTINCT xtype AS xtype, xtype AS name FROM syscolumns;
+
+-- V_CLASSSCHEDULES: WIC/Calendar/Mapping/ClassScheduleListItemMapping.vb (005 frmScheduleGroupClass, 043
+-- CalendarManager.GetClassSchedules): each class with each of its enrollments (a class without one once), the
+-- member and household enrolled and the household's language.
+CREATE VIEW V_CLASSSCHEDULES AS
+SELECT cs.CLASSSCHEDULEID AS ClassScheduleId, e.ENROLLMENTID AS EnrollmentID, cs.AGENCYID AS AgencyID,
+       cs.SERVICESITEID AS ServiceSiteID, e.HOUSEHOLDID AS HouseholdId,
+       IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, '') AS MemberName, cs.CLASSDATE AS ClassDate,
+       cs.CLASSTIME AS ClassTime, ct.TOPIC AS Topic, ar.NAME AS Resource, l.DESCRIPTION AS Language,
+       cs.DURATION AS DURATION, cs.SEATAVAILABLE AS SEATAVAILABLE, cs.SEATSFILLED AS SEATSFILLED,
+       cs.APPOINTMENTRESOURCEID AS APPOINTMENTRESOURCEID, cs.CLASSTYPEID AS CLASSTYPEID, e.STATEWICID AS STATEWICID,
+       h.LANGUAGE1 AS LanguagePreferred
+FROM CLASSSCHEDULE cs
+LEFT JOIN CLASSENROLLMENT e ON e.CLASSSCHEDULEID = cs.CLASSSCHEDULEID
+LEFT JOIN MEMBER m ON m.STATEWICID = e.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = e.HOUSEHOLDID
+LEFT JOIN CLASSTYPE ct ON ct.CLASSTYPEID = cs.CLASSTYPEID
+LEFT JOIN APPOINTMENTRESOURCE ar ON ar.APPOINTMENTRESOURCEID = cs.APPOINTMENTRESOURCEID
+LEFT JOIN REFERENCEDICTIONARY l ON l.CATEGORY = 'LANGUAGE' AND l.EXTERNALID = cs.LANGUAGE;
 
 -- ======== MasterCalendar (018): the calendars it prints (after the tables they read)
 -- V_GROUPCLASS_CALENDAR: WIC/Calendar/Mapping/GroupClassCalendarListItemMapping.vb (018 frmPrintClinicClassCalendar
