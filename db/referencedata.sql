@@ -2173,6 +2173,27 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('QuestionType', 'T/F', 'True/False', 3, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('AnswerType', 'SR', 'Single response', 1, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('AnswerType', 'MR', 'Multiple response', 2, 'Y', 'Y', 'N');
+-- F1 Nutrition Assessment tab (062 ctlInterviewAgencyTab / frmInterviewAgencyContact): the state's nutrition assessment,
+-- two questions for pregnant, postpartum and breastfeeding women and children (the contact reads the state office's and
+-- the clinic's interview agencies of the participant's status, age category and breastfeeding amount): what she eats
+-- on a usual day (a short answer, which Copy Answer offers from the household's earlier contacts) and a supplement
+-- (single response, Yes / No). A question is asked only with an answer row (055 InterviewAgencyPackage.PrepareForContact):
+-- the short answer's is one without text.
+INSERT INTO Interview (InterviewID, InterviewType, CreateUserID, CreateDtTm) VALUES (1, 'SNA', 'clinic1', '2024-01-01');
+INSERT INTO InterviewAgency (InterviewAgencyID, InterviewID, AgencyID, WICStatus, AgeCategoryID, AmountBreastfeeding, CreateUserID, CreateDtTm) VALUES
+    (1, 1, '000', 'P', '1', '4', 'clinic1', '2024-01-01'), (2, 1, '000', 'N', '1', '4', 'clinic1', '2024-01-01'),
+    (3, 1, '000', 'B', '1', '1', 'clinic1', '2024-01-01'), (4, 1, '000', 'B', '1', '2', 'clinic1', '2024-01-01'),
+    (5, 1, '000', 'C', '1', '4', 'clinic1', '2024-01-01');
+INSERT INTO InterviewName (InterviewNameID, Description, CreateUserID, CreateDtTm) VALUES (1, 'Usual diet', 'clinic1', '2024-01-01'), (2, 'Supplements', 'clinic1', '2024-01-01');
+INSERT INTO InterviewText (InterviewTextID, Description, CreateUserID, CreateDtTm) VALUES
+    (1, 'What does the participant eat and drink on a usual day?', 'clinic1', '2024-01-01'),
+    (2, 'Does the participant take a vitamin or mineral supplement?', 'clinic1', '2024-01-01'),
+    (3, 'Yes', 'clinic1', '2024-01-01'), (4, 'No', 'clinic1', '2024-01-01');
+INSERT INTO InterviewQuestion (InterviewID, InterviewQuestionID, QuestionType, AnswerType, InterviewTextID, InterviewNameID, RequireAnswer, EffectiveDate, EndDate, SortValue, CreateUserID, CreateDtTm) VALUES
+    (1, 1, 'SA', NULL, 1, 1, 0, '2000-01-01', NULL, 1, 'clinic1', '2024-01-01'),
+    (1, 2, 'MC', 'SR', 2, 2, 0, '2000-01-01', NULL, 2, 'clinic1', '2024-01-01');
+INSERT INTO InterviewAnswer (InterviewID, InterviewQuestionID, InterviewAnswerID, NextInterviewQuestionID, InterviewTextID, RequireComment, Active, SortValue, CreateUserID, CreateDtTm) VALUES
+    (1, 1, 1, NULL, NULL, 0, 1, 1, 'clinic1', '2024-01-01'), (1, 2, 1, NULL, 3, 0, 1, 1, 'clinic1', '2024-01-01'), (1, 2, 2, NULL, 4, 0, 1, 2, 'clinic1', '2024-01-01');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('AnswerType', 'T/F', 'True/False', 3, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('AnswerType', 'Y/N', 'Yes/No', 4, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('AnswerNextAction', '1', 'Next question', 1, 'Y', 'Y', 'N');
