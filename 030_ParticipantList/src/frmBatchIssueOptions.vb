@@ -203,7 +203,7 @@ Public Class frmBatchIssueOptions
 
     ''' <summary>
     ''' Maps a period's first date to a grid column 0 to 4, counted from this month. Months before
-    ''' mFirstMonth are pushed into the next year. Example: mFirstMonth 11 and today in December
+    ''' mFirstMonth, and those of the next year, are pushed into the next year. Example: mFirstMonth 11 and today in December
     ''' puts a January FDTU at 1+12-12+1 = 2 and a December FDTU at 1. Results above 4 fall into
     ''' column 4. A result below 0 matches no case in AddCheck, so that period is not shown.
     ''' </summary>
@@ -211,7 +211,7 @@ Public Class frmBatchIssueOptions
         Dim retval As Integer
 
         Dim mm As Integer = dt.Month
-        If mm < mFirstMonth Then mm += 12
+        If mm < mFirstMonth OrElse dt.Year > Today.Year Then mm += 12
 
         retval = mm - Today.Month + 1
         If retval < 5 Then
