@@ -123,6 +123,7 @@ Partial Public Class ctlDemographics
                 If Not BusinessRules.GetHideMedicaidID Then .MedicaidID = txtMedicaidID.Text
                 If IsDate(uccDateOfBirth.Value) Then .DateOfBirth = CDate(uccDateOfBirth.Value)
                 If ucboGender.Value IsNot Nothing Then .GenderCode = ucboGender.Value.ToString
+                If cboWICStatus.SelectedValue IsNot Nothing Then .WicStatusCode = CStr(cboWICStatus.SelectedValue)
                 .SocialSecurityNumber = umeSocialSecurityNumber.GetText(UltraWinMaskedEdit.MaskMode.Raw).Trim
                 If ucboResidencyProof.Value IsNot Nothing Then
                     .ResidencyProofCode = ucboResidencyProof.Value.ToString
