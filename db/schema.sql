@@ -1981,26 +1981,22 @@ CREATE TABLE V_DUAL_ENROLLMENT (
     DUALENROLLPRINTCYM int NULL
 );
 
--- V_DUAL_PARTICIPATION (a view in the product; a table here): Mapping/DualParticipationFileListItemMapping.vb
-CREATE TABLE V_DUAL_PARTICIPATION (
-    STATEWICID varchar(9) NULL,
-    LASTNAME varchar(25) NULL,
-    FIRSTNAME varchar(20) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    DATEOFBIRTH datetime NULL,
-    MAILADDRESS varchar(50) NULL,
-    MAILCITY varchar(30) NULL,
-    MAILSTATE varchar(2) NULL,
-    CERTEFFECTIVEDATE datetime NULL,
-    CERTENDDATE datetime NULL,
-    CERTTERMDATE datetime NULL,
-    WICSTATUS varchar(1) NULL,
-    FIRSTUSEDATE datetime NULL,
-    LASTUSEDATE datetime NULL,
-    IssuedDate datetime NULL,
-    ParticipationDate varchar(6) NULL,
-    PaidDate datetime NULL
-);
+-- V_DUAL_PARTICIPATION: the query text of the dual participation file (044 CaseLoadManager.GetDualParticipationFileItems
+-- fills [FROMDATE] and [TODATE], short dates): each benefit set redeemed (paid) whose first day to use falls in the
+-- period, with its participant (the household's mailing address, the certification's start, due and termination dates, the last check's
+-- last day to use), the set's WIC status, days to use, issue date, participation month and last paid date.
+CREATE VIEW V_DUAL_PARTICIPATION AS
+SELECT 'SELECT m.STATEWICID, m.LASTNAME, m.FIRSTNAME, m.MIDDLEINITIAL, m.DATEOFBIRTH, h.MAILADDRESS, h.MAILCITY, h.MAILSTATE,
+ m.CERTSTARTDATE AS CERTEFFECTIVEDATE, m.CERTIFICATIONDUEDATE AS CERTENDDATE, m.TERMINATEDDATE AS CERTTERMDATE, s.WICSTATUS,
+ s.FIRSTUSEDATE, s.LASTUSEDATE, s.ISSUEDDATE AS IssuedDate, s.PARTICIPATIONDATE AS ParticipationDate,
+ p.PaidDate, m.LASTCHECKLDTU AS LastCheckLastDateToUse
+FROM FOODINSTRUMENTSET s
+JOIN (SELECT FOODINSTRUMENTSETID, MAX(PAIDDATE) AS PaidDate FROM FOODINSTRUMENT WHERE PAIDDATE IS NOT NULL
+ GROUP BY FOODINSTRUMENTSETID) p ON p.FOODINSTRUMENTSETID = s.FOODINSTRUMENTSETID
+JOIN MEMBER m ON m.STATEWICID = s.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+WHERE s.FIRSTUSEDATE >= CONVERT(datetime, ''[FROMDATE]'') AND s.FIRSTUSEDATE < DATEADD(day, 1, CONVERT(datetime, ''[TODATE]''))
+ORDER BY m.STATEWICID, s.FIRSTUSEDATE' AS SQLTEXT;
 
 -- V_ENROLLMENT_CASES (a view in the product; a table here): Mapping/DualParticipationCasesListItemMapping.vb
 CREATE TABLE V_ENROLLMENT_CASES (
