@@ -1165,7 +1165,8 @@ CREATE TABLE V_Inventory_Issued (
     FirstName varchar(20) NULL,
     LastName varchar(25) NULL,
     MiddleInitial varchar(1) NULL,
-    NonWicWomanID int NULL
+    NonWicWomanID int NULL,
+    BFCounselorId int NULL
 );
 
 -- V_INVENTORY_ISSUED_NON_TRACKED_ITEMS (a view in the product; a table here): Mapping/Common.vb
