@@ -1,0 +1,34 @@
+''' <summary>
+''' P8 the state office report list (issue 55, entries A to L): Generate Dual Participation File (CaseLoadManager's query
+''' text from V_DUAL_PARTICIPATION) and Breast Pump Issuance to Breastfeeding Counselors (V_Inventory_Issued's BFCounselorId).
+''' </summary>
+Public Class H55fTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub DualParticipationFileListsTheRedeemedSetsOfThePeriod()
+        AddHousehold("10000551")
+        AddMember("20000551", "10000551", "Dora", New Date(1995, 3, 8), "P")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE, PARTICIPATIONDATE, FIRSTUSEDATE, LASTUSEDATE) VALUES (551, '20000551', '010', '011', 'P', '2025-07-01', '202507', '2025-07-05', '2025-08-04'), (552, '20000551', '010', '011', 'P', '2025-07-01', '202507', '2025-07-06', '2025-08-05'), (553, '20000551', '010', '011', 'P', '2025-08-01', '202508', '2025-08-05', '2025-09-04')")
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, PAIDAMT, PAIDDATE) VALUES (551, 551, 'D0000551', 12.5, '2025-07-10'), (552, 552, 'D0000552', NULL, NULL), (553, 553, 'D0000553', 9, '2025-08-10')")
+
+        Dim items = New WIC.CaseloadMgmt.CaseLoadManager().GetDualParticipationFileItems(New Date(2025, 7, 1), New Date(2025, 7, 31))
+
+        Assert.Equal({"20000551:Dora:Capital City:202507:07/10/2025"}, items.Cast(Of WIC.CaseloadMgmt.DualParticipationFileListItem).Select(Function(i) i.StateWicId & ":" & i.FirstName & ":" & i.City & ":" & i.Participationdate & ":" & i.PaidDate.ToString("MM/dd/yyyy")))
+    End Sub
+
+    <Fact>
+    Public Sub BreastPumpIssuanceToCounselorsKeepsTheIssuesWithACounselor()
+        Exec("INSERT INTO V_Inventory_Issued (SerialNbr, IssuedDate, CustomerId, BFCounselorFirstName, BFCounselorLastName, ServiceSiteId, Class, SubClass, SubClassUse, SubClassType, Quantity, BFCounselorId) VALUES ('BP-551', '2026-12-10', 551, 'Ann', 'Helper', '011', 'BF', 'P', 'S', 'E', 1, 5), ('BP-552', '2026-12-11', 552, NULL, NULL, '011', 'BF', 'P', 'S', 'E', 1, NULL)")
+
+        Dim items = New WIC.Breastfeeding.BreastFeedingManager().GetBreastpumpIssueToBFCounselorsListItems({"011"}, "S", "E", New Date(2026, 12, 1), New Date(2026, 12, 16))
+
+        Assert.Equal({"BP-551:Helper"}, items.Cast(Of WIC.Breastfeeding.BreastpumpIssueToBFCounselorsListItem).Select(Function(i) i.SerialNumber & ":" & i.BFCounselorLastName))
+    End Sub
+
+End Class
