@@ -2276,16 +2276,6 @@ CREATE TABLE V_INCOME_ELIGIBILITY (
     PovertyAbove250 int NULL
 );
 
--- V_INCOME_GUIDELINES (a view in the product; a table here): Mapping/IncomeGuidelineListItemMapping.vb
-CREATE TABLE V_INCOME_GUIDELINES (
-    FISCALYEAR varchar(4) NULL,
-    HOUSEHOLDSIZE int NULL,
-    POVERTY100 int NULL,
-    POVERTY133 int NULL,
-    POVERTY170 int NULL,
-    POVERTY185 int NULL
-);
-
 -- V_MEDICAID_ADJUNCTIVE_ITEMS (a view in the product; a table here): Mapping/MedicaidAdjunctiveListItemMapping.vb
 CREATE TABLE V_MEDICAID_ADJUNCTIVE_ITEMS (
     AgencyId varchar(3) NULL,
@@ -6388,6 +6378,15 @@ CREATE TABLE INCOMEELIGIBILITYAMOUNT (
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (FISCALYEAR, HOUSEHOLDSIZE)
 );
+
+-- V_INCOME_GUIDELINES: the Income Guidelines report's rows (044 CaseLoadManager.GetIncomeGuidelineItems, by fiscal year):
+-- for each household size, the yearly income at 100, 133, 170 and 185 percent of poverty, from the fiscal year's WIC
+-- income limit (INCOMEELIGIBILITYAMOUNT, 185 percent of poverty).
+CREATE VIEW V_INCOME_GUIDELINES AS
+SELECT FISCALYEAR, HOUSEHOLDSIZE, CAST(ROUND(ANNUALAMOUNT / 1.85) AS int) AS POVERTY100,
+       CAST(ROUND(ANNUALAMOUNT * 1.33 / 1.85) AS int) AS POVERTY133, CAST(ROUND(ANNUALAMOUNT * 1.70 / 1.85) AS int) AS POVERTY170,
+       CAST(ROUND(ANNUALAMOUNT) AS int) AS POVERTY185
+FROM INCOMEELIGIBILITYAMOUNT;
 
 -- INCOMEITEM: Mapping/IncomeItemMapping.vb
 CREATE TABLE INCOMEITEM (

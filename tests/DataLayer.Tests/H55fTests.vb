@@ -1,6 +1,7 @@
 ''' <summary>
 ''' P8 the state office report list (issue 55, entries A to L): Generate Dual Participation File (CaseLoadManager's query
-''' text from V_DUAL_PARTICIPATION) and Breast Pump Issuance to Breastfeeding Counselors (V_Inventory_Issued's BFCounselorId).
+''' text from V_DUAL_PARTICIPATION) Breast Pump Issuance to Breastfeeding Counselors (V_Inventory_Issued's BFCounselorId) and Income Guidelines
+''' (V_INCOME_GUIDELINES).
 ''' </summary>
 Public Class H55fTests
     Inherits ClinicJobTestBase
@@ -29,6 +30,15 @@ Public Class H55fTests
         Dim items = New WIC.Breastfeeding.BreastFeedingManager().GetBreastpumpIssueToBFCounselorsListItems({"011"}, "S", "E", New Date(2026, 12, 1), New Date(2026, 12, 16))
 
         Assert.Equal({"BP-551:Helper"}, items.Cast(Of WIC.Breastfeeding.BreastpumpIssueToBFCounselorsListItem).Select(Function(i) i.SerialNumber & ":" & i.BFCounselorLastName))
+    End Sub
+
+    <Fact>
+    Public Sub IncomeGuidelinesGiveThePovertyLevelsOfTheFiscalYearsIncomeLimits()
+        Exec("INSERT INTO INCOMEELIGIBILITYAMOUNT (FISCALYEAR, HOUSEHOLDSIZE, ANNUALAMOUNT, MONTHLYAMOUNT, WEEKLYAMOUNT) VALUES ('2031', 1, 37000, 3084, 712), ('2031', 2, 50000, 4167, 962)")
+
+        Dim items = New WIC.CaseloadMgmt.CaseLoadManager().GetIncomeGuidelineItems("2031")
+
+        Assert.Equal({"1:20000:26600:34000:37000", "2:27027:35946:45946:50000"}, items.Cast(Of WIC.CaseloadMgmt.IncomeGuidelineListItem).OrderBy(Function(i) i.HouseholdSize).Select(Function(i) i.HouseholdSize & ":" & i.Poverty100 & ":" & i.Poverty133 & ":" & i.Poverty170 & ":" & i.Poverty185))
     End Sub
 
 End Class
