@@ -5252,12 +5252,14 @@ CREATE TABLE V_FORMULAITEM (
     SortOrder int NULL
 );
 
--- V_ITEMS_PAID_WITHOUT_ISSUANCE (a view in the product; a table here): Mapping/PaidWithoutIssuanceListItemMapping.vb
-CREATE TABLE V_ITEMS_PAID_WITHOUT_ISSUANCE (
-    SerialNo varchar(8) NULL,
-    PaidDate datetime NULL,
-    PaidAmount int NULL
-);
+-- V_ITEMS_PAID_WITHOUT_ISSUANCE: the List of Items Paid without Issuance report's rows (050 FoodInstrumentsManager
+-- .GetListOfPaidItemsWithoutIssuance, by PaidDate): the food instruments paid that no benefit set issued (no
+-- FOODINSTRUMENTSET of theirs), as uspGetPaidWithoutIssuanceData lists them.
+CREATE VIEW V_ITEMS_PAID_WITHOUT_ISSUANCE AS
+SELECT f.SERIALNO AS SerialNo, f.PAIDDATE AS PaidDate, f.PAIDAMT AS PaidAmount
+FROM FOODINSTRUMENT f
+WHERE f.PAIDDATE IS NOT NULL
+  AND NOT EXISTS (SELECT 1 FROM FOODINSTRUMENTSET s WHERE s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID);
 
 -- V_SpeicalFormulaRxExpirationListItems (a view in the product; a table here): Mapping/SpecialFormulaRxExpirationListItemMapping.vb
 CREATE TABLE V_SpeicalFormulaRxExpirationListItems (

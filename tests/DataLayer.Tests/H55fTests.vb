@@ -1,7 +1,7 @@
 ''' <summary>
 ''' P8 the state office report list (issue 55, entries A to L): Generate Dual Participation File (CaseLoadManager's query
-''' text from V_DUAL_PARTICIPATION) Breast Pump Issuance to Breastfeeding Counselors (V_Inventory_Issued's BFCounselorId) and Income Guidelines
-''' (V_INCOME_GUIDELINES).
+''' text from V_DUAL_PARTICIPATION) Breast Pump Issuance to Breastfeeding Counselors (V_Inventory_Issued's BFCounselorId) Income Guidelines
+''' (V_INCOME_GUIDELINES) and List of Items Paid without Issuance (V_ITEMS_PAID_WITHOUT_ISSUANCE).
 ''' </summary>
 Public Class H55fTests
     Inherits ClinicJobTestBase
@@ -39,6 +39,18 @@ Public Class H55fTests
         Dim items = New WIC.CaseloadMgmt.CaseLoadManager().GetIncomeGuidelineItems("2031")
 
         Assert.Equal({"1:20000:26600:34000:37000", "2:27027:35946:45946:50000"}, items.Cast(Of WIC.CaseloadMgmt.IncomeGuidelineListItem).OrderBy(Function(i) i.HouseholdSize).Select(Function(i) i.HouseholdSize & ":" & i.Poverty100 & ":" & i.Poverty133 & ":" & i.Poverty170 & ":" & i.Poverty185))
+    End Sub
+
+    <Fact>
+    Public Sub ItemsPaidWithoutIssuanceAreTheMonthsPaidInstrumentsNoSetIssued()
+        AddHousehold("10000561")
+        AddMember("20000561", "10000561", "Rita", New Date(1996, 4, 4), "P")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, PARTICIPATIONDATE) VALUES (561, '20000561', '010', '011', 'P', '203103')")
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, PAIDAMT, PAIDDATE) VALUES (561, 561, 'P0000561', 20, '2031-03-05'), (562, 99561, 'P0000562', 18, '2031-03-06'), (563, 99562, 'P0000563', 7, NULL)")
+
+        Dim items = New WIC.FoodInstruments.FoodInstrumentsManager().GetListOfPaidItemsWithoutIssuance(3, 2031)
+
+        Assert.Equal({"P0000562:18"}, items.Cast(Of WIC.FoodInstruments.PaidWithoutIssuanceListItem).Select(Function(i) i.SerialNo & ":" & i.PaidAmount))
     End Sub
 
 End Class
