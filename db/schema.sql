@@ -1165,7 +1165,8 @@ CREATE TABLE V_Inventory_Issued (
     FirstName varchar(20) NULL,
     LastName varchar(25) NULL,
     MiddleInitial varchar(1) NULL,
-    NonWicWomanID int NULL
+    NonWicWomanID int NULL,
+    BFCounselorId int NULL
 );
 
 -- V_INVENTORY_ISSUED_NON_TRACKED_ITEMS (a view in the product; a table here): Mapping/Common.vb
@@ -1959,26 +1960,22 @@ CREATE TABLE V_DUAL_ENROLLMENT (
     DUALENROLLPRINTCYM int NULL
 );
 
--- V_DUAL_PARTICIPATION (a view in the product; a table here): Mapping/DualParticipationFileListItemMapping.vb
-CREATE TABLE V_DUAL_PARTICIPATION (
-    STATEWICID varchar(9) NULL,
-    LASTNAME varchar(25) NULL,
-    FIRSTNAME varchar(20) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    DATEOFBIRTH datetime NULL,
-    MAILADDRESS varchar(50) NULL,
-    MAILCITY varchar(30) NULL,
-    MAILSTATE varchar(2) NULL,
-    CERTEFFECTIVEDATE datetime NULL,
-    CERTENDDATE datetime NULL,
-    CERTTERMDATE datetime NULL,
-    WICSTATUS varchar(1) NULL,
-    FIRSTUSEDATE datetime NULL,
-    LASTUSEDATE datetime NULL,
-    IssuedDate datetime NULL,
-    ParticipationDate varchar(6) NULL,
-    PaidDate datetime NULL
-);
+-- V_DUAL_PARTICIPATION: the query text of the dual participation file (044 CaseLoadManager.GetDualParticipationFileItems
+-- fills [FROMDATE] and [TODATE], short dates): each benefit set redeemed (paid) whose first day to use falls in the
+-- period, with its participant (the household's mailing address, the certification's start, due and termination dates, the last check's
+-- last day to use), the set's WIC status, days to use, issue date, participation month and last paid date.
+CREATE VIEW V_DUAL_PARTICIPATION AS
+SELECT 'SELECT m.STATEWICID, m.LASTNAME, m.FIRSTNAME, m.MIDDLEINITIAL, m.DATEOFBIRTH, h.MAILADDRESS, h.MAILCITY, h.MAILSTATE,
+ m.CERTSTARTDATE AS CERTEFFECTIVEDATE, m.CERTIFICATIONDUEDATE AS CERTENDDATE, m.TERMINATEDDATE AS CERTTERMDATE, s.WICSTATUS,
+ s.FIRSTUSEDATE, s.LASTUSEDATE, s.ISSUEDDATE AS IssuedDate, s.PARTICIPATIONDATE AS ParticipationDate,
+ p.PaidDate, m.LASTCHECKLDTU AS LastCheckLastDateToUse
+FROM FOODINSTRUMENTSET s
+JOIN (SELECT FOODINSTRUMENTSETID, MAX(PAIDDATE) AS PaidDate FROM FOODINSTRUMENT WHERE PAIDDATE IS NOT NULL
+ GROUP BY FOODINSTRUMENTSETID) p ON p.FOODINSTRUMENTSETID = s.FOODINSTRUMENTSETID
+JOIN MEMBER m ON m.STATEWICID = s.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+WHERE s.FIRSTUSEDATE >= CONVERT(datetime, ''[FROMDATE]'') AND s.FIRSTUSEDATE < DATEADD(day, 1, CONVERT(datetime, ''[TODATE]''))
+ORDER BY m.STATEWICID, s.FIRSTUSEDATE' AS SQLTEXT;
 
 -- V_ENROLLMENT_CASES (a view in the product; a table here): Mapping/DualParticipationCasesListItemMapping.vb
 CREATE TABLE V_ENROLLMENT_CASES (
@@ -2255,16 +2252,6 @@ CREATE TABLE V_INCOME_ELIGIBILITY (
     Poverty185 int NULL,
     Poverty250 int NULL,
     PovertyAbove250 int NULL
-);
-
--- V_INCOME_GUIDELINES (a view in the product; a table here): Mapping/IncomeGuidelineListItemMapping.vb
-CREATE TABLE V_INCOME_GUIDELINES (
-    FISCALYEAR varchar(4) NULL,
-    HOUSEHOLDSIZE int NULL,
-    POVERTY100 int NULL,
-    POVERTY133 int NULL,
-    POVERTY170 int NULL,
-    POVERTY185 int NULL
 );
 
 -- V_MEDICAID_ADJUNCTIVE_ITEMS (a view in the product; a table here): Mapping/MedicaidAdjunctiveListItemMapping.vb
@@ -5209,12 +5196,14 @@ CREATE TABLE V_FORMULAITEM (
     SortOrder int NULL
 );
 
--- V_ITEMS_PAID_WITHOUT_ISSUANCE (a view in the product; a table here): Mapping/PaidWithoutIssuanceListItemMapping.vb
-CREATE TABLE V_ITEMS_PAID_WITHOUT_ISSUANCE (
-    SerialNo varchar(8) NULL,
-    PaidDate datetime NULL,
-    PaidAmount int NULL
-);
+-- V_ITEMS_PAID_WITHOUT_ISSUANCE: the List of Items Paid without Issuance report's rows (050 FoodInstrumentsManager
+-- .GetListOfPaidItemsWithoutIssuance, by PaidDate): the food instruments paid that no benefit set issued (no
+-- FOODINSTRUMENTSET of theirs), as uspGetPaidWithoutIssuanceData lists them.
+CREATE VIEW V_ITEMS_PAID_WITHOUT_ISSUANCE AS
+SELECT f.SERIALNO AS SerialNo, f.PAIDDATE AS PaidDate, f.PAIDAMT AS PaidAmount
+FROM FOODINSTRUMENT f
+WHERE f.PAIDDATE IS NOT NULL
+  AND NOT EXISTS (SELECT 1 FROM FOODINSTRUMENTSET s WHERE s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID);
 
 -- V_SpeicalFormulaRxExpirationListItems (a view in the product; a table here): Mapping/SpecialFormulaRxExpirationListItemMapping.vb
 CREATE TABLE V_SpeicalFormulaRxExpirationListItems (
@@ -6335,6 +6324,15 @@ CREATE TABLE INCOMEELIGIBILITYAMOUNT (
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (FISCALYEAR, HOUSEHOLDSIZE)
 );
+
+-- V_INCOME_GUIDELINES: the Income Guidelines report's rows (044 CaseLoadManager.GetIncomeGuidelineItems, by fiscal year):
+-- for each household size, the yearly income at 100, 133, 170 and 185 percent of poverty, from the fiscal year's WIC
+-- income limit (INCOMEELIGIBILITYAMOUNT, 185 percent of poverty).
+CREATE VIEW V_INCOME_GUIDELINES AS
+SELECT FISCALYEAR, HOUSEHOLDSIZE, CAST(ROUND(ANNUALAMOUNT / 1.85) AS int) AS POVERTY100,
+       CAST(ROUND(ANNUALAMOUNT * 1.33 / 1.85) AS int) AS POVERTY133, CAST(ROUND(ANNUALAMOUNT * 1.70 / 1.85) AS int) AS POVERTY170,
+       CAST(ROUND(ANNUALAMOUNT) AS int) AS POVERTY185
+FROM INCOMEELIGIBILITYAMOUNT;
 
 -- INCOMEITEM: Mapping/IncomeItemMapping.vb
 CREATE TABLE INCOMEITEM (
