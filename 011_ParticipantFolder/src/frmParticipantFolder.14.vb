@@ -301,12 +301,12 @@ Partial Public Class frmParticipantFolder
     ''' <summary>
     ''' Menu items are addressed by position in the SystemTools drop-down, so reordering that menu
     ''' changes what these lines toggle. In MIMETOClinic and InventRec modes only item 0 is toggled;
-    ''' other modes toggle items 0, 1 and 4.
+    ''' the state and local office menus (Change Password, Select Default Printers) none; other modes items 0, 1 and 4.
     ''' </summary>
     Private Sub DisableSystemToolBarForMIMETO(ByVal flag As Boolean)
         If (WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.MIMETOClinic) Or (WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.InventRec) Then
             tbbSystemTools.DropDownMenu.MenuItems(0).Enabled = flag               ' Change Certification Status
-        Else
+        ElseIf Not (WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.StateOffice Or WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.LocalOffice) Then
             tbbSystemTools.DropDownMenu.MenuItems(0).Enabled = flag               ' Change Certification Status
             tbbSystemTools.DropDownMenu.MenuItems(1).Enabled = flag               ' Change Participant Status
             tbbSystemTools.DropDownMenu.MenuItems(4).Enabled = flag               ' Waiting List  
