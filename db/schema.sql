@@ -1410,19 +1410,6 @@ CREATE TABLE RESOURCESCHEDULE (
     PRIMARY KEY (AGENCYID, SERVICESITEID, APPOINTMENTRESOURCEID, AVAILABILITYDATE, STARTTIME)
 );
 
--- V_ClassEnrollments (a view in the product; a table here): WIC/Calendar/Mapping/ClassEnrollmentListItemMapping.vb
-CREATE TABLE V_ClassEnrollments (
-    ClassScheduleId int NOT NULL,
-    LastName varchar(25) NULL,
-    FirstName varchar(20) NULL,
-    ClientName varchar(1) NULL,
-    StateWicId varchar(8) NOT NULL,
-    HouseholdId varchar(8) NULL,
-    WicCategory varchar(1) NULL,
-    Telephone1 varchar(10) NULL,
-    PRIMARY KEY (ClassScheduleId, StateWicId)
-);
-
 -- V_CLASS_ATTENDANCE (a view in the product; a table here): WIC/Calendar/Mapping/ClassAttendanceListItemMapping.vb
 CREATE TABLE V_CLASS_ATTENDANCE (
     AgencyId varchar(3) NULL,
@@ -1598,25 +1585,6 @@ CREATE TABLE V_Schedules (
     AuthRepLastname varchar(25) NULL,
     FormattedMemberName varchar(25) NULL,
     AppointmentKept varchar(1) NULL
-);
-
--- V_UpcomingAppointments (a view in the product; a table here): WIC/Calendar/Mapping/UpcomingAppointmentsMapping.vb
-CREATE TABLE V_UpcomingAppointments (
-    AgencyId varchar(3) NULL,
-    AppointmentDate datetime NULL,
-    Appointmenttime varchar(4) NULL,
-    AppointmentResourceId int NULL,
-    Resource varchar(50) NULL,
-    StateWicId varchar(8) NULL,
-    HouseholdId varchar(8) NULL,
-    ServiceSiteID varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    MemberName varchar(25) NULL,
-    HIGHRISK varchar(1) NULL,
-    InterpreterNeeded varchar(1) NULL,
-    Telephone1 varchar(10) NULL,
-    Disability varchar(1) NULL,
-    Description varchar(50) NULL
 );
 
 -- ======== 044_WICCaseloadMgmt
@@ -12529,6 +12497,36 @@ LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = e.HOUSEHOLDID
 LEFT JOIN CLASSTYPE ct ON ct.CLASSTYPEID = cs.CLASSTYPEID
 LEFT JOIN APPOINTMENTRESOURCE ar ON ar.APPOINTMENTRESOURCEID = cs.APPOINTMENTRESOURCEID
 LEFT JOIN REFERENCEDICTIONARY l ON l.CATEGORY = 'LANGUAGE' AND l.EXTERNALID = cs.LANGUAGE;
+
+-- V_ClassEnrollments: WIC/Calendar/Mapping/ClassEnrollmentListItemMapping.vb (043 CalendarManager.GetClassEnrollments;
+-- 018 frmAdjustClassSchedules refuses to delete a class that has any): each enrollment in a class, with the member's
+-- name and category (MEMBER.WICSTATUS) and the household's telephone. ClientName, one character that nothing reads,
+-- is left empty.
+CREATE VIEW V_ClassEnrollments AS
+SELECT e.CLASSSCHEDULEID AS ClassScheduleId, m.LASTNAME AS LastName, m.FIRSTNAME AS FirstName, NULL AS ClientName,
+       e.STATEWICID AS StateWicId, e.HOUSEHOLDID AS HouseholdId, m.WICSTATUS AS WicCategory, h.TELEPHONE1 AS Telephone1
+FROM CLASSENROLLMENT e
+LEFT JOIN MEMBER m ON m.STATEWICID = e.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = e.HOUSEHOLDID;
+
+-- V_UpcomingAppointments: WIC/Calendar/Mapping/UpcomingAppointmentsMapping.vb (043 CalendarManager.GetUpcomingAppointments;
+-- the caller filters by agency, clinic, date range and resource; 018 frmViewAppointmentTypes refuses to delete a type
+-- that one of them has): each appointment, with the clinic, the resource, the type's description, the member's name,
+-- high-risk and disability flags and the household's telephone and interpreter flag.
+CREATE VIEW V_UpcomingAppointments AS
+SELECT p.AGENCYID AS AgencyId, p.APPOINTMENTDATE AS AppointmentDate, p.APPOINTMENTTIME AS Appointmenttime,
+       p.APPOINTMENTRESOURCEID AS AppointmentResourceId, r.NAME AS Resource, p.STATEWICID AS StateWicId,
+       p.HOUSEHOLDID AS HouseholdId, p.SERVICESITEID AS ServiceSiteID, s.SERVICESITENAME AS ServiceSiteName,
+       RTRIM(COALESCE(m.LASTNAME, '')) || ', ' || COALESCE(m.FIRSTNAME, '') AS MemberName,
+       COALESCE(m.HIGHRISK, 'N') AS HIGHRISK, COALESCE(h.INTERPRETERNEEDED, 'N') AS InterpreterNeeded,
+       h.TELEPHONE1 AS Telephone1, m.DISABILITY AS Disability, t.DESCRIPTION AS Description,
+       p.APPOINTMENTTYPEID AS AppointmentTypeID
+FROM APPOINTMENT p
+LEFT JOIN MEMBER m ON m.STATEWICID = p.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = p.HOUSEHOLDID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = p.AGENCYID AND s.SERVICESITEID = p.SERVICESITEID
+LEFT JOIN APPOINTMENTRESOURCE r ON r.APPOINTMENTRESOURCEID = p.APPOINTMENTRESOURCEID
+LEFT JOIN APPOINTMENTTYPE t ON t.APPOINTMENTTYPEID = p.APPOINTMENTTYPEID;
 
 -- ======== MasterCalendar (018): the calendars it prints (after the tables they read)
 -- V_GROUPCLASS_CALENDAR: WIC/Calendar/Mapping/GroupClassCalendarListItemMapping.vb (018 frmPrintClinicClassCalendar
