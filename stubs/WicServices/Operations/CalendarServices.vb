@@ -62,6 +62,12 @@ Namespace Global.WicServicesStandIn.Operations
             Return New CalendarManager().GetResourceSchedules(agencyId, clinicId, DateTime.MinValue, DateTime.MinValue)
         End Function
 
+        ''' <summary>018 frmAdjustClassSchedules (Delete), 057 CalendarServicesAgent: a class's enrollments, or the empty text
+        ''' where it has none (CalendarManager.GetClassEnrollments answers Nothing, which both callers cannot read).</summary>
+        Public Function GetClassEnrollments(ByVal classScheduleId As Integer) As Object
+            Return If(CObj(New CalendarManager().GetClassEnrollments(classScheduleId)), "")
+        End Function
+
         ''' <summary>018 frmToggleDayAsHoliday, Apply to Agency: the date a holiday of each clinic given.</summary>
         Public Sub SaveHolidays(ByVal agencyId As String, ByVal clinics() As Object, ByVal holidayDate As Date, ByVal description As String)
             Dim manager As New CalendarManager()
