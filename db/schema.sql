@@ -494,23 +494,15 @@ CREATE TABLE V_COUNTYCITYBYZIP (
     PRIMARY KEY (COUNTYCITYZIPID, ZIPCODE)
 );
 
--- V_OUTREACHAGENCY (a view in the product; a table here): Mapping/OutreachAgencyListItemMapping.vb
-CREATE TABLE V_OUTREACHAGENCY (
-    AGENCYID varchar(3) NULL,
-    AGENCYNAME varchar(50) NULL,
-    COUNTYCODE varchar(3) NULL,
-    COUNTYNAME varchar(3) NULL,
-    ORGANIZATIONNAME varchar(80) NULL,
-    CONTACTNAME varchar(50) NULL,
-    ADDRESS1 varchar(50) NULL,
-    ADDRESS2 varchar(50) NULL,
-    CITY varchar(30) NULL,
-    STATECODE varchar(2) NULL,
-    ZIPCODE varchar(9) NULL,
-    TELEPHONE1 varchar(10) NULL,
-    TELEPHONE2 varchar(10) NULL,
-    CREATEUSERID varchar(20) NULL
-);
+-- V_OUTREACHAGENCY: Mapping/OutreachAgencyListItemMapping.vb; the outreach agencies (OUTREACHAGENCY, as 022
+-- OutreachAgencyMapping writes them) with their agency's and county's names, under the view's column names.
+CREATE VIEW V_OUTREACHAGENCY AS
+SELECT o.AGENCYID, a.NAME AS AGENCYNAME, o.COUNTYCD AS COUNTYCODE, c.NAME AS COUNTYNAME, o.ORGANIZATIONNAME, o.CONTACTNAME,
+       o.ADDRESS AS ADDRESS1, CAST(NULL AS varchar(50)) AS ADDRESS2, o.CITY, o.STATECD AS STATECODE, o.ZIPCODE,
+       o.TELEPHONE AS TELEPHONE1, CAST(NULL AS varchar(10)) AS TELEPHONE2, o.CREATEUSERID
+FROM OUTREACHAGENCY o
+LEFT JOIN AGENCY a ON a.AGENCYID = o.AGENCYID
+LEFT JOIN COUNTY c ON c.COUNTYCD = o.COUNTYCD;
 
 -- V_QUESTIONAIRE_SUMMARY (a view in the product; a table here): Mapping/QuestionnaireAnswersListItemMapping.vb
 CREATE TABLE V_QUESTIONAIRE_SUMMARY (
