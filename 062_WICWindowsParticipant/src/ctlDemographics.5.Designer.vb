@@ -302,7 +302,7 @@ Partial Public Class ctlDemographics
         Me.uccDateVerify.Size = New System.Drawing.Size(84, 21)
         Me.uccDateVerify.TabIndex = 0
         Me.uccDateVerify.Tag = "DateVerify"
-        Me.uccDateVerify.Value = New Date(2013, 3, 18, 0, 0, 0, 0)
+        Me.uccDateVerify.Value = Nothing
         Me.cboFixedNighttimeLocation.Location = New System.Drawing.Point(298, 20)
         Me.cboFixedNighttimeLocation.MaxLength = 30
         Me.cboFixedNighttimeLocation.Name = "cboFixedNighttimeLocation"
