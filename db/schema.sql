@@ -555,20 +555,16 @@ CREATE TABLE V_SURVEY_COMMENTS (
     MEMOTEXT varchar(4000) NULL
 );
 
--- V_SURVEY_RESULTS (a view in the product; a table here): Mapping/SurveyResultsListItemMapping.vb
-CREATE TABLE V_SURVEY_RESULTS (
-    AGENCYID varchar(3) NULL,
-    SERVICESITEID varchar(3) NULL,
-    QUESTIONNBR int NULL,
-    QUESTION varchar(1000) NULL,
-    ANSWERCD varchar(2) NULL,
-    RESPONDENTID int NULL,
-    MEMOTEXT varchar(4000) NULL,
-    LANGUAGECD varchar(2) NULL,
-    CREATEDATE datetime NULL,
-    AGENCYNAME varchar(50) NULL,
-    SERVICESITENAME varchar(50) NULL
-);
+-- V_SURVEY_RESULTS: Mapping/SurveyResultsListItemMapping.vb; each survey answer (SurveyResponse) with its question's text
+-- in the answer's language, the respondent's agency and clinic and their names, dated when the answer was kept.
+CREATE VIEW V_SURVEY_RESULTS AS
+SELECT sr.AGENCYID, sr.SERVICESITEID, r.QUESTIONNBR, q.QUESTIONTEXT AS QUESTION, r.ANSWERCD, r.RESPONDENTID, r.MEMOTEXT,
+       r.LANGUAGECD, r.CREATEDTTM AS CREATEDATE, a.NAME AS AGENCYNAME, s.SERVICESITENAME
+FROM SurveyResponse r
+JOIN SurveyRespondent sr ON sr.RESPONDENTID = r.RESPONDENTID AND sr.SURVEYID = r.SURVEYID
+LEFT JOIN SURVEYQUESTION q ON q.SURVEYID = r.SURVEYID AND q.QUESTIONNBR = r.QUESTIONNBR AND q.LANGUAGECD = r.LANGUAGECD
+LEFT JOIN AGENCY a ON a.AGENCYID = sr.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = sr.AGENCYID AND s.SERVICESITEID = sr.SERVICESITEID;
 
 -- ======== 027_WICCharting
 
@@ -2214,29 +2210,6 @@ CREATE TABLE V_INCOME_ELIGIBILITY (
     PovertyAbove250 int NULL
 );
 
--- V_MEDICAID_ADJUNCTIVE_ITEMS (a view in the product; a table here): Mapping/MedicaidAdjunctiveListItemMapping.vb
-CREATE TABLE V_MEDICAID_ADJUNCTIVE_ITEMS (
-    AgencyId varchar(3) NULL,
-    ServiceSiteId varchar(3) NULL,
-    CountInfant int NULL,
-    Child12Cnt int NULL,
-    Child23Cnt int NULL,
-    Child34Cnt int NULL,
-    Child45Cnt int NULL,
-    PregnantCnt int NULL,
-    BreastFedCnt int NULL,
-    NonBreastFedCnt int NULL,
-    MedInfantCnt int NULL,
-    MedChild12Cnt int NULL,
-    MedChild23Cnt int NULL,
-    MedChild34Cnt int NULL,
-    MedChild45Cnt int NULL,
-    MedPregnantCnt int NULL,
-    MedBreastfedCnt int NULL,
-    MedNonBreastfedCnt int NULL,
-    CertEffectiveDateCYM varchar(6) NULL
-);
-
 -- V_MIGRANT_ENROLLMENT (a view in the product; a table here): Mapping/MigrantReportListItemMapping.vb
 CREATE TABLE V_MIGRANT_ENROLLMENT (
     AGENCYID varchar(3) NULL,
@@ -2267,28 +2240,6 @@ CREATE TABLE V_MONTHLY_TERMINATION_SUMMARY (
     servicesitename varchar(50) NULL
 );
 
--- V_NEWLY_ENROLLED_PREGNANCY_TRIMESTER_DETAIL (a view in the product; a table here): Mapping/NewlyEnrolledPregnancyTrimesterDetailListItemMapping.vb
-CREATE TABLE V_NEWLY_ENROLLED_PREGNANCY_TRIMESTER_DETAIL (
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    StateCd varchar(2) NULL,
-    RaceCode varchar(3) NULL,
-    RaceName varchar(135) NULL,
-    Trimester11 int NULL,
-    Trimester12 int NULL,
-    Trimester13 int NULL,
-    Trimester1N int NULL,
-    Trimester21 int NULL,
-    Trimester22 int NULL,
-    Trimester23 int NULL,
-    Trimester2N int NULL,
-    Trimester31 int NULL,
-    Trimester32 int NULL,
-    Trimester33 int NULL,
-    Trimester3N int NULL,
-    ParticipationCYM varchar(6) NULL
-);
-
 -- V_NON_PARTICIPATION_REASON (a view in the product; a table here): Mapping/NonParticipationReasonListItemMapping.vb
 CREATE TABLE V_NON_PARTICIPATION_REASON (
     AGENCYID varchar(3) NULL,
@@ -2316,22 +2267,6 @@ CREATE TABLE V_PARTICIPANTS_FI_ISSUED (
     PRIORITYDESC varchar(10) NULL,
     PARTICIPATIONCYM int NULL,
     CLCount int NULL
-);
-
--- V_PARTICIPANT_INSURANCE_TYPE_ITEMS (a view in the product; a table here): Mapping/ParticipantInsuranceTypeListItemMapping.vb
-CREATE TABLE V_PARTICIPANT_INSURANCE_TYPE_ITEMS (
-    COUNTYCD varchar(3) NULL,
-    COUNTYNAME varchar(30) NULL,
-    INSURANCETYPE varchar(1) NULL,
-    INSURANCE varchar(135) NULL,
-    MEDICALHOMETYPE varchar(1) NULL,
-    MEDICALHOME varchar(135) NULL,
-    COUNTINFANTS int NULL,
-    COUNTCHILDREN int NULL,
-    COUNTPREGNANT int NULL,
-    COUNTBREASTFED int NULL,
-    COUNTNONBREASTFED int NULL,
-    ParticipationCYM int NULL
 );
 
 -- V_REPORTED_PARTICIPATION_UNDUP (a view in the product; a table here): Mapping/ParticipationUndupListItemMapping.vb
@@ -4808,6 +4743,32 @@ CREATE TABLE MEMBER (
     PRIMARY KEY (STATEWICID)
 );
 
+-- V_MEDICAID_ADJUNCTIVE_ITEMS: Mapping/MedicaidAdjunctiveListItemMapping.vb; per clinic and month of the certification's start
+-- (yyyyMM), the certified participants (MEMBER) by category (children by whole years of age at the start) and, of them,
+-- those on Medicaid (MEDICAID = 'Y').
+CREATE VIEW V_MEDICAID_ADJUNCTIVE_ITEMS AS
+SELECT m.AGENCYID AS AgencyId, m.SERVICESITEID AS ServiceSiteId,
+       SUM(CASE WHEN m.WICSTATUS = 'I' THEN 1 ELSE 0 END) AS CountInfant,
+       SUM(CASE WHEN m.WICSTATUS = 'C' AND CAST((strftime('%Y%m%d', m.CERTSTARTDATE) - strftime('%Y%m%d', m.DATEOFBIRTH)) / 10000 AS int) = 1 THEN 1 ELSE 0 END) AS Child12Cnt,
+       SUM(CASE WHEN m.WICSTATUS = 'C' AND CAST((strftime('%Y%m%d', m.CERTSTARTDATE) - strftime('%Y%m%d', m.DATEOFBIRTH)) / 10000 AS int) = 2 THEN 1 ELSE 0 END) AS Child23Cnt,
+       SUM(CASE WHEN m.WICSTATUS = 'C' AND CAST((strftime('%Y%m%d', m.CERTSTARTDATE) - strftime('%Y%m%d', m.DATEOFBIRTH)) / 10000 AS int) = 3 THEN 1 ELSE 0 END) AS Child34Cnt,
+       SUM(CASE WHEN m.WICSTATUS = 'C' AND CAST((strftime('%Y%m%d', m.CERTSTARTDATE) - strftime('%Y%m%d', m.DATEOFBIRTH)) / 10000 AS int) = 4 THEN 1 ELSE 0 END) AS Child45Cnt,
+       SUM(CASE WHEN m.WICSTATUS = 'P' THEN 1 ELSE 0 END) AS PregnantCnt,
+       SUM(CASE WHEN m.WICSTATUS = 'B' THEN 1 ELSE 0 END) AS BreastFedCnt,
+       SUM(CASE WHEN m.WICSTATUS = 'N' THEN 1 ELSE 0 END) AS NonBreastFedCnt,
+       SUM(CASE WHEN m.WICSTATUS = 'I' AND m.MEDICAID = 'Y' THEN 1 ELSE 0 END) AS MedInfantCnt,
+       SUM(CASE WHEN m.WICSTATUS = 'C' AND CAST((strftime('%Y%m%d', m.CERTSTARTDATE) - strftime('%Y%m%d', m.DATEOFBIRTH)) / 10000 AS int) = 1 AND m.MEDICAID = 'Y' THEN 1 ELSE 0 END) AS MedChild12Cnt,
+       SUM(CASE WHEN m.WICSTATUS = 'C' AND CAST((strftime('%Y%m%d', m.CERTSTARTDATE) - strftime('%Y%m%d', m.DATEOFBIRTH)) / 10000 AS int) = 2 AND m.MEDICAID = 'Y' THEN 1 ELSE 0 END) AS MedChild23Cnt,
+       SUM(CASE WHEN m.WICSTATUS = 'C' AND CAST((strftime('%Y%m%d', m.CERTSTARTDATE) - strftime('%Y%m%d', m.DATEOFBIRTH)) / 10000 AS int) = 3 AND m.MEDICAID = 'Y' THEN 1 ELSE 0 END) AS MedChild34Cnt,
+       SUM(CASE WHEN m.WICSTATUS = 'C' AND CAST((strftime('%Y%m%d', m.CERTSTARTDATE) - strftime('%Y%m%d', m.DATEOFBIRTH)) / 10000 AS int) = 4 AND m.MEDICAID = 'Y' THEN 1 ELSE 0 END) AS MedChild45Cnt,
+       SUM(CASE WHEN m.WICSTATUS = 'P' AND m.MEDICAID = 'Y' THEN 1 ELSE 0 END) AS MedPregnantCnt,
+       SUM(CASE WHEN m.WICSTATUS = 'B' AND m.MEDICAID = 'Y' THEN 1 ELSE 0 END) AS MedBreastfedCnt,
+       SUM(CASE WHEN m.WICSTATUS = 'N' AND m.MEDICAID = 'Y' THEN 1 ELSE 0 END) AS MedNonBreastfedCnt,
+       strftime('%Y%m', m.CERTSTARTDATE) AS CertEffectiveDateCYM
+FROM MEMBER m
+WHERE m.CERTSTARTDATE IS NOT NULL
+GROUP BY m.AGENCYID, m.SERVICESITEID, strftime('%Y%m', m.CERTSTARTDATE);
+
 -- MILKSUBSTITUTIONTYPE: Mapping/MilkSubstitutionTypeMapping.vb
 CREATE TABLE MILKSUBSTITUTIONTYPE (
     MILKSUBSTITUTIONTYPE varchar(2) NOT NULL,
@@ -6142,6 +6103,25 @@ CREATE TABLE HOUSEHOLD (
     PRIMARY KEY (HOUSEHOLDID)
 );
 
+-- V_PARTICIPANT_INSURANCE_TYPE_ITEMS: Mapping/ParticipantInsuranceTypeListItemMapping.vb; per participation month (the benefit
+-- sets' PARTICIPATIONDATE, yyyyMM), the household's county and the member's insurance and medical home types (their
+-- descriptions from REFERENCEDICTIONARY INSTYPE and TYPMEDHOME), the participants issued benefits by the sets' category.
+CREATE VIEW V_PARTICIPANT_INSURANCE_TYPE_ITEMS AS
+SELECT h.COUNTYCD, c.NAME AS COUNTYNAME, m.INSURANCETYPE, i.DESCRIPTION AS INSURANCE, m.MEDICALHOMETYPE, t.DESCRIPTION AS MEDICALHOME,
+       COUNT(DISTINCT CASE WHEN p.WICSTATUS = 'I' THEN p.STATEWICID END) AS COUNTINFANTS,
+       COUNT(DISTINCT CASE WHEN p.WICSTATUS = 'C' THEN p.STATEWICID END) AS COUNTCHILDREN,
+       COUNT(DISTINCT CASE WHEN p.WICSTATUS = 'P' THEN p.STATEWICID END) AS COUNTPREGNANT,
+       COUNT(DISTINCT CASE WHEN p.WICSTATUS = 'B' THEN p.STATEWICID END) AS COUNTBREASTFED,
+       COUNT(DISTINCT CASE WHEN p.WICSTATUS = 'N' THEN p.STATEWICID END) AS COUNTNONBREASTFED,
+       CAST(p.PARTICIPATIONDATE AS int) AS ParticipationCYM
+FROM FOODINSTRUMENTSET p
+JOIN MEMBER m ON m.STATEWICID = p.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN COUNTY c ON c.COUNTYCD = h.COUNTYCD
+LEFT JOIN REFERENCEDICTIONARY i ON i.CATEGORY = 'INSTYPE' AND i.EXTERNALID = m.INSURANCETYPE
+LEFT JOIN REFERENCEDICTIONARY t ON t.CATEGORY = 'TYPMEDHOME' AND t.EXTERNALID = m.MEDICALHOMETYPE
+GROUP BY h.COUNTYCD, c.NAME, m.INSURANCETYPE, i.DESCRIPTION, m.MEDICALHOMETYPE, t.DESCRIPTION, p.PARTICIPATIONDATE;
+
 -- HOUSEHOLDCHANGE: Mapping/HouseholdIdChangeMapping.vb
 CREATE TABLE HOUSEHOLDCHANGE (
     HOUSEHOLDCHANGEID int NOT NULL,
@@ -6766,6 +6746,39 @@ CREATE TABLE PREGNANCY (
     CLOSELIVEBIRTH varchar(1) NULL,
     PRIMARY KEY (PREGNANCYID)
 );
+
+-- V_NEWLY_ENROLLED_PREGNANCY_TRIMESTER_DETAIL: Mapping/NewlyEnrolledPregnancyTrimesterDetailListItemMapping.vb; per agency, race
+-- and month of the certification's start (yyyyMM), the pregnant women (MEMBER WICSTATUS 'P', their latest PREGNANCY) by the
+-- trimester (from LMPSTART: under 14 weeks 1, under 28 weeks 2, else 3) they enrolled in (TrimesterE?) and the one their
+-- prenatal care began in (PRENATALCAREBEGANDATE, MMyyyy; N when none is kept or NOPRENATALCARE is 'Y').
+CREATE VIEW V_NEWLY_ENROLLED_PREGNANCY_TRIMESTER_DETAIL AS
+SELECT x.AGENCYID AS AgencyId, a.NAME AS AgencyName, a.STATECD AS StateCd, x.RACEETHNICITY AS RaceCode, r.RACEDESCRIPTION AS RaceName,
+       SUM(CASE WHEN x.ENROLLED = 1 AND x.PRENATAL = '1' THEN 1 ELSE 0 END) AS Trimester11,
+       SUM(CASE WHEN x.ENROLLED = 1 AND x.PRENATAL = '2' THEN 1 ELSE 0 END) AS Trimester12,
+       SUM(CASE WHEN x.ENROLLED = 1 AND x.PRENATAL = '3' THEN 1 ELSE 0 END) AS Trimester13,
+       SUM(CASE WHEN x.ENROLLED = 1 AND x.PRENATAL = 'N' THEN 1 ELSE 0 END) AS Trimester1N,
+       SUM(CASE WHEN x.ENROLLED = 2 AND x.PRENATAL = '1' THEN 1 ELSE 0 END) AS Trimester21,
+       SUM(CASE WHEN x.ENROLLED = 2 AND x.PRENATAL = '2' THEN 1 ELSE 0 END) AS Trimester22,
+       SUM(CASE WHEN x.ENROLLED = 2 AND x.PRENATAL = '3' THEN 1 ELSE 0 END) AS Trimester23,
+       SUM(CASE WHEN x.ENROLLED = 2 AND x.PRENATAL = 'N' THEN 1 ELSE 0 END) AS Trimester2N,
+       SUM(CASE WHEN x.ENROLLED = 3 AND x.PRENATAL = '1' THEN 1 ELSE 0 END) AS Trimester31,
+       SUM(CASE WHEN x.ENROLLED = 3 AND x.PRENATAL = '2' THEN 1 ELSE 0 END) AS Trimester32,
+       SUM(CASE WHEN x.ENROLLED = 3 AND x.PRENATAL = '3' THEN 1 ELSE 0 END) AS Trimester33,
+       SUM(CASE WHEN x.ENROLLED = 3 AND x.PRENATAL = 'N' THEN 1 ELSE 0 END) AS Trimester3N,
+       x.CYM AS ParticipationCYM
+FROM (SELECT m.AGENCYID, m.RACEETHNICITY, strftime('%Y%m', m.CERTSTARTDATE) AS CYM,
+             CASE WHEN julianday(m.CERTSTARTDATE) - julianday(g.LMPSTART) < 98 THEN 1
+                  WHEN julianday(m.CERTSTARTDATE) - julianday(g.LMPSTART) < 196 THEN 2 ELSE 3 END AS ENROLLED,
+             CASE WHEN g.NOPRENATALCARE = 'Y' OR length(trim(COALESCE(g.PRENATALCAREBEGANDATE, ''))) <> 6 THEN 'N'
+                  WHEN julianday(substr(g.PRENATALCAREBEGANDATE, 3, 4) || '-' || substr(g.PRENATALCAREBEGANDATE, 1, 2) || '-01') - julianday(g.LMPSTART) < 98 THEN '1'
+                  WHEN julianday(substr(g.PRENATALCAREBEGANDATE, 3, 4) || '-' || substr(g.PRENATALCAREBEGANDATE, 1, 2) || '-01') - julianday(g.LMPSTART) < 196 THEN '2'
+                  ELSE '3' END AS PRENATAL
+      FROM MEMBER m
+      JOIN PREGNANCY g ON g.PREGNANCYID = (SELECT MAX(PREGNANCYID) FROM PREGNANCY WHERE STATEWICID = m.STATEWICID)
+      WHERE m.WICSTATUS = 'P' AND m.CERTSTARTDATE IS NOT NULL AND g.LMPSTART IS NOT NULL) x
+LEFT JOIN AGENCY a ON a.AGENCYID = x.AGENCYID
+LEFT JOIN RACEETHNICITY r ON r.WICRACEETHNICITYCD = x.RACEETHNICITY
+GROUP BY x.AGENCYID, a.NAME, a.STATECD, x.RACEETHNICITY, r.RACEDESCRIPTION, x.CYM;
 
 -- PRIORITYPERWICSTATUS: Mapping/PriorityPerWicStatusItemMapping.vb
 CREATE TABLE PRIORITYPERWICSTATUS (
