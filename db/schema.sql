@@ -1132,109 +1132,6 @@ CREATE TABLE V_BFCOUNSELOR_CONTACT_REFERRALS (
     BFCOUNSELORID int NULL
 );
 
--- V_Inventory_Issued (a view in the product; a table here): Mapping/BreastpumpIssueToBFCounselorsListItemMapping.vb, Mapping/Common.vb
-CREATE TABLE V_Inventory_Issued (
-    SerialNbr varchar(20) NULL,
-    ReturnedDate datetime NULL,
-    ReturnedReason varchar(135) NULL,
-    IssuedDate datetime NULL,
-    CustomerId int NULL,
-    BFCounselorFirstName varchar(20) NULL,
-    BFCounselorLastName varchar(25) NULL,
-    BFCounselorMI varchar(1) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    Class varchar(2) NULL,
-    SubClass varchar(2) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    ManufacturerBrandTypeId int NULL,
-    Quantity int NULL,
-    SubClassUse varchar(1) NULL,
-    SubClassType varchar(1) NULL,
-    ActDelivDate datetime NULL,
-    HouseholdAddress varchar(50) NULL,
-    HouseholdCity varchar(30) NULL,
-    HouseholdState varchar(2) NULL,
-    HouseholdZip varchar(9) NULL,
-    Telephone varchar(10) NULL,
-    StateWicId varchar(8) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    NonWicWomanID int NULL,
-    BFCounselorId int NULL
-);
-
--- V_INVENTORY_ISSUED_NON_TRACKED_ITEMS (a view in the product; a table here): Mapping/Common.vb
-CREATE TABLE V_INVENTORY_ISSUED_NON_TRACKED_ITEMS (
-    StateWicId varchar(8) NULL,
-    IssuedDate datetime NULL,
-    CustomerId int NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    Class varchar(2) NULL,
-    SubClass varchar(2) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    ManufacturerBrandTypeId int NULL,
-    SubClassUse varchar(1) NULL,
-    SubClassType varchar(1) NULL,
-    Quantity int NULL
-);
-
--- V_INVENTORY_RETURNED_TO_MANUFACTURER (a view in the product; a table here): Mapping/BreastpumpReturnedToManufacturerListItemMapping.vb
-CREATE TABLE V_INVENTORY_RETURNED_TO_MANUFACTURER (
-    RETURNEDTOMANUFACTURERDATE datetime NULL,
-    ReturnedReason varchar(135) NULL,
-    Notes varchar(400) NULL,
-    StateWicId varchar(8) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    Class varchar(2) NULL,
-    SubClass varchar(2) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    ManufacturerBrandTypeId int NULL,
-    SubClassUse varchar(1) NULL,
-    SubClassType varchar(1) NULL,
-    SubClassUseDescription varchar(135) NULL,
-    SubClassTypeDescription varchar(135) NULL
-);
-
--- V_SO_BREASTPUMPS_LOANED_LOCATIONS (a view in the product; a table here): Mapping/BreastpumpLoanedLocationMapping.vb
-CREATE TABLE V_SO_BREASTPUMPS_LOANED_LOCATIONS (
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    Servicesiteid varchar(3) NULL,
-    LoanedDate datetime NULL,
-    Name varchar(80) NULL,
-    PumpId varchar(20) NULL,
-    Class varchar(2) NULL,
-    SubClass varchar(2) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUse varchar(1) NULL,
-    ServiceSiteName varchar(50) NULL,
-    SubClassType varchar(1) NULL
-);
-
 -- ======== 043_WIC
 
 -- APPOINTMENT: WIC/Calendar/Mapping/AppointmentMapping.vb
@@ -12252,6 +12149,99 @@ LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
 LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
 LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
 LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
+
+-- V_Inventory_Issued, V_INVENTORY_ISSUED_NON_TRACKED_ITEMS, V_INVENTORY_RETURNED_TO_MANUFACTURER,
+-- V_SO_BREASTPUMPS_LOANED_LOCATIONS: 042 Mapping/Common.vb (BreastpumpIssueListItemMapping, BFSupplyIssueListItemMapping),
+-- BreastpumpIssueToBFCounselorsListItemMapping, BreastpumpReturnedToManufacturerListItemMapping,
+-- BreastpumpLoanedLocationMapping (BreastFeedingManager.GetBreastpumpIssueListItems by agency and site, sub class use and
+-- type, issue dates, a StateWicId; GetBFSupplyIssueListItems by site and issue dates;
+-- GetBreastpumpIssueToBFCounselorsListItems with a BFCounselorId; GetBreastpumpReturnedToManufacturerListItems by class,
+-- sub class, use, type, return dates, site; GetBreastpumpLoanedLocations by site: the state office's breast pump
+-- reports). In the product views. Each issue of an item (INVENTORYISSUED) of tracked (V_Inventory_Issued, the serial
+-- number of INVENTORYITEM) or untracked inventory (V_INVENTORY_ISSUED_NON_TRACKED_ITEMS), with its product named as in
+-- V_BP_INVENTORY_DETAIL, the customer it went to (CUSTOMER: a participant, MEMBER and HOUSEHOLD; an outreach woman,
+-- NonWicWoman; a counselor, BFCOUNSELOR), and the clinic: the participant's, else the one of the item's inventory
+-- location (INVENTORYLOCATION, LOCATION); the return reason is its INVRETURNRSN description. Returned to the manufacturer:
+-- the issues returned with a returned item (INVENTORYISSUED.RETURNEDITEMID, INVENTORYRETURNEDITEM: its date and notes).
+-- Loaned to locations: each item (INVENTORYITEM) on loan (status L) from its inventory location, since its status date.
+CREATE VIEW V_Inventory_Issued AS
+SELECT it.SERIALNBR AS SerialNbr, ii.RETURNEDDATE AS ReturnedDate, COALESCE(rr.DESCRIPTION, ii.RETURNEDREASONCD) AS ReturnedReason,
+       ii.ISSUEDDATE AS IssuedDate, ii.CUSTOMERID AS CustomerId, bc.FIRSTNAME AS BFCounselorFirstName,
+       bc.LASTNAME AS BFCounselorLastName, bc.MIDDLEINITIAL AS BFCounselorMI,
+       COALESCE(mb.AGENCYID, l.AgencyID) AS AgencyId, ag.NAME AS AgencyName,
+       COALESCE(mb.SERVICESITEID, l.ServiceSiteID) AS ServiceSiteId, ss.SERVICESITENAME AS ServiceSiteName,
+       p.CLASS AS Class, p.SUBCLASS AS SubClass, m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.MANUFACTURERBRANDTYPEID AS ManufacturerBrandTypeId, ii.QUANTITY AS Quantity, p.SUBCLASSUSE AS SubClassUse,
+       p.SUBCLASSTYPE AS SubClassType, NULL AS ActDelivDate, COALESCE(h.MAILADDRESS, w.MailAddress) AS HouseholdAddress,
+       COALESCE(h.MAILCITY, w.MailCity) AS HouseholdCity, COALESCE(h.MAILSTATE, w.MailState) AS HouseholdState,
+       COALESCE(h.MAILZIP, w.MailZip) AS HouseholdZip, COALESCE(h.TELEPHONE1, w.Telephone1) AS Telephone,
+       cu.STATEWICID AS StateWicId, COALESCE(mb.FIRSTNAME, w.FirstName) AS FirstName,
+       COALESCE(mb.LASTNAME, w.LastName) AS LastName, COALESCE(mb.MIDDLEINITIAL, w.MiddleInitial) AS MiddleInitial,
+       cu.NONWICWOMANID AS NonWicWomanID, cu.BFCOUNSELORID AS BFCounselorId
+FROM INVENTORYISSUED ii
+JOIN INVENTORY inv ON inv.INVENTORYID = ii.INVENTORYID AND inv.ISTRACKED = 'Y'
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+LEFT JOIN INVENTORYITEM it ON it.INVENTORYITEMID = ii.INVENTORYITEMID
+LEFT JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = it.INVENTORYLOCATIONID
+LEFT JOIN LOCATION l ON l.LocationID = il.LOCATIONID
+LEFT JOIN CUSTOMER cu ON cu.CUSTOMERID = ii.CUSTOMERID
+LEFT JOIN MEMBER mb ON mb.STATEWICID = cu.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = mb.HOUSEHOLDID
+LEFT JOIN NonWicWoman w ON w.NonWicWomanId = cu.NONWICWOMANID
+LEFT JOIN BFCOUNSELOR bc ON bc.BFCOUNSELORID = cu.BFCOUNSELORID
+LEFT JOIN AGENCY ag ON ag.AGENCYID = COALESCE(mb.AGENCYID, l.AgencyID)
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = COALESCE(mb.AGENCYID, l.AgencyID) AND ss.SERVICESITEID = COALESCE(mb.SERVICESITEID, l.ServiceSiteID)
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY rr ON rr.CATEGORY = 'INVRETURNRSN' AND rr.EXTERNALID = ii.RETURNEDREASONCD;
+CREATE VIEW V_INVENTORY_ISSUED_NON_TRACKED_ITEMS AS
+SELECT cu.STATEWICID AS StateWicId, ii.ISSUEDDATE AS IssuedDate, ii.CUSTOMERID AS CustomerId,
+       COALESCE(mb.FIRSTNAME, w.FirstName) AS FirstName, COALESCE(mb.LASTNAME, w.LastName) AS LastName,
+       COALESCE(mb.MIDDLEINITIAL, w.MiddleInitial) AS MiddleInitial, mb.AGENCYID AS AgencyId, ag.NAME AS AgencyName,
+       mb.SERVICESITEID AS ServiceSiteId, ss.SERVICESITENAME AS ServiceSiteName, p.CLASS AS Class, p.SUBCLASS AS SubClass,
+       m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.MANUFACTURERBRANDTYPEID AS ManufacturerBrandTypeId, p.SUBCLASSUSE AS SubClassUse, p.SUBCLASSTYPE AS SubClassType,
+       ii.QUANTITY AS Quantity
+FROM INVENTORYISSUED ii
+JOIN INVENTORY inv ON inv.INVENTORYID = ii.INVENTORYID AND COALESCE(inv.ISTRACKED, 'N') <> 'Y'
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+LEFT JOIN CUSTOMER cu ON cu.CUSTOMERID = ii.CUSTOMERID
+LEFT JOIN MEMBER mb ON mb.STATEWICID = cu.STATEWICID
+LEFT JOIN NonWicWoman w ON w.NonWicWomanId = cu.NONWICWOMANID
+LEFT JOIN AGENCY ag ON ag.AGENCYID = mb.AGENCYID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = mb.AGENCYID AND ss.SERVICESITEID = mb.SERVICESITEID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID;
+CREATE VIEW V_INVENTORY_RETURNED_TO_MANUFACTURER AS
+SELECT r.RETURNEDDATE AS RETURNEDTOMANUFACTURERDATE, i.ReturnedReason AS ReturnedReason, r.NOTES AS Notes,
+       i.StateWicId AS StateWicId, i.FirstName AS FirstName, i.LastName AS LastName, i.MiddleInitial AS MiddleInitial,
+       i.AgencyId AS AgencyId, i.AgencyName AS AgencyName, i.ServiceSiteId AS ServiceSiteId, i.ServiceSiteName AS ServiceSiteName,
+       i.Class AS Class, i.SubClass AS SubClass, i.ManufacturerName AS ManufacturerName, i.Brand AS Brand, i.BrandType AS BrandType,
+       i.ManufacturerBrandTypeId AS ManufacturerBrandTypeId, i.SubClassUse AS SubClassUse, i.SubClassType AS SubClassType,
+       COALESCE(su.DESCRIPTION, i.SubClassUse) AS SubClassUseDescription, COALESCE(st.DESCRIPTION, i.SubClassType) AS SubClassTypeDescription
+FROM INVENTORYISSUED ii
+JOIN INVENTORYRETURNEDITEM r ON r.INVENTORYRETURNEDITEMID = ii.RETURNEDITEMID
+JOIN V_Inventory_Issued i ON i.CustomerId = ii.CUSTOMERID AND i.IssuedDate = ii.ISSUEDDATE AND i.SerialNbr IS r.SERIALNBR
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = i.SubClassUse
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = i.SubClassType;
+CREATE VIEW V_SO_BREASTPUMPS_LOANED_LOCATIONS AS
+SELECT l.AgencyID AS AgencyId, ag.NAME AS AgencyName, l.ServiceSiteID AS Servicesiteid, it.STATUSDATE AS LoanedDate,
+       it.LOANEDLOCATION AS Name, it.SERIALNBR AS PumpId, p.CLASS AS Class, p.SUBCLASS AS SubClass, m.NAME AS ManufacturerName,
+       b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType, p.SUBCLASSUSE AS SubClassUse, ss.SERVICESITENAME AS ServiceSiteName,
+       p.SUBCLASSTYPE AS SubClassType
+FROM INVENTORYITEM it
+JOIN INVENTORY inv ON inv.INVENTORYID = it.INVENTORYID
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = it.INVENTORYLOCATIONID
+JOIN LOCATION l ON l.LocationID = il.LOCATIONID
+LEFT JOIN AGENCY ag ON ag.AGENCYID = l.AgencyID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = l.AgencyID AND ss.SERVICESITEID = l.ServiceSiteID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+WHERE it.STATUS = 'L';
 
 -- P6 waiting list (062 frmWaitingListManager; 055 ParticipantManager.GetWaitingListItems / GetWaitingListActivationListItems):
 -- the two views the product has, replacing their stand-in tables. An entry is on the list while its REASONREMOVED is

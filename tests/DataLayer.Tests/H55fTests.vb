@@ -25,9 +25,12 @@ Public Class H55fTests
 
     <Fact>
     Public Sub BreastPumpIssuanceToCounselorsKeepsTheIssuesWithACounselor()
-        Exec("INSERT INTO V_Inventory_Issued (SerialNbr, IssuedDate, CustomerId, BFCounselorFirstName, BFCounselorLastName, ServiceSiteId, Class, SubClass, SubClassUse, SubClassType, Quantity, BFCounselorId) VALUES ('BP-551', '2026-12-10', 551, 'Ann', 'Helper', '011', 'BF', 'P', 'S', 'E', 1, 5), ('BP-552', '2026-12-11', 552, NULL, NULL, '011', 'BF', 'P', 'S', 'E', 1, NULL)")
+        Exec("INSERT INTO BFCOUNSELOR (BFCOUNSELORID, LASTNAME, FIRSTNAME) VALUES (5, 'Helper', 'Ann')")
+        Exec("INSERT INTO CUSTOMER (CUSTOMERID, TYPE, BFCOUNSELORID) VALUES (551, 'C', 5), (552, 'N', NULL)")
+        Exec("INSERT INTO INVENTORYITEM (INVENTORYITEMID, INVENTORYID, SERIALNBR, INVENTORYLOCATIONID, STATUS) VALUES (551, 901, 'BP-551', 2, 'I'), (552, 901, 'BP-552', 2, 'I')")
+        Exec("INSERT INTO INVENTORYISSUED (INVENTORYISSUEDID, INVENTORYID, INVENTORYITEMID, CUSTOMERID, ISSUEDDATE, QUANTITY) VALUES (551, 901, 551, 551, '2026-12-10', 1), (552, 901, 552, 552, '2026-12-11', 1)")
 
-        Dim items = New WIC.Breastfeeding.BreastFeedingManager().GetBreastpumpIssueToBFCounselorsListItems({"011"}, "S", "E", New Date(2026, 12, 1), New Date(2026, 12, 16))
+        Dim items = New WIC.Breastfeeding.BreastFeedingManager().GetBreastpumpIssueToBFCounselorsListItems({"011"}, "M", "E", New Date(2026, 12, 1), New Date(2026, 12, 16))
 
         Assert.Equal({"BP-551:Helper"}, items.Cast(Of WIC.Breastfeeding.BreastpumpIssueToBFCounselorsListItem).Select(Function(i) i.SerialNumber & ":" & i.BFCounselorLastName))
     End Sub
