@@ -2,7 +2,8 @@
 ''' P8 the state office report list (issue 55): the breast pump reports read views over the issues the breastfeeding
 ''' windows write (INVENTORYISSUED, CUSTOMER, INVENTORYITEM, INVENTORYRETURNEDITEM): Breast Pump Issuance
 ''' (V_Inventory_Issued), Supplies Issuance (V_INVENTORY_ISSUED_NON_TRACKED_ITEMS), Returned to Manufacturer
-''' (V_INVENTORY_RETURNED_TO_MANUFACTURER) and Loaned to Locations (V_SO_BREASTPUMPS_LOANED_LOCATIONS).
+''' (V_INVENTORY_RETURNED_TO_MANUFACTURER), Loaned to Locations (V_SO_BREASTPUMPS_LOANED_LOCATIONS); and Dual Enrollment
+''' (V_DUAL_ENROLLMENT over DUPLICATEENROLLPARTICIPATION and the members).
 ''' </summary>
 Public Class H55hTests
     Inherits ClinicJobTestBase
@@ -56,6 +57,18 @@ Public Class H55hTests
         Dim items = New WIC.Breastfeeding.BreastFeedingManager().GetBreastpumpLoanedLocations({"011"})
 
         Assert.Equal({"BP-5554:County Hospital"}, items.Cast(Of WIC.Breastfeeding.BreastpumpLoanedLocation).Select(Function(i) i.PumpId & ":" & i.LocationName))
+    End Sub
+
+    <Fact>
+    Public Sub DualEnrollmentListsThePairsOfThePrintMonthWithTheirMembersClinics()
+        AddHousehold("10005561")
+        AddMember("20005561", "10005561", "Nia", New Date(2024, 1, 5), "C")
+        AddMember("20005562", "10005561", "Nia", New Date(2024, 1, 5), "C")
+        Exec("INSERT INTO DUPLICATEENROLLPARTICIPATION (STATEWICID1, LASTNAME1, FIRSTNAME1, STATEWICID2, LASTNAME2, FIRSTNAME2, DUALENROLLPRINTCYM) VALUES ('20005561', 'Lee', 'Nia', '20005562', 'Lee', 'Nia', 203209)")
+
+        Dim items = New WIC.CaseloadMgmt.CaseLoadManager().GetDualEnrollmentItems(9, 2032)
+
+        Assert.Equal({"20005561:010:011:20005562:5 Elm Street"}, items.Cast(Of WIC.CaseloadMgmt.DualEnrollmentListItem).Select(Function(i) i.StateWicId1 & ":" & i.AgencyId1 & ":" & i.ServiceSiteId1 & ":" & i.StateWicId2 & ":" & i.Address2))
     End Sub
 
 End Class
