@@ -1120,109 +1120,6 @@ CREATE TABLE V_BFCOUNSELOR_CONTACT_REFERRALS (
     BFCOUNSELORID int NULL
 );
 
--- V_Inventory_Issued (a view in the product; a table here): Mapping/BreastpumpIssueToBFCounselorsListItemMapping.vb, Mapping/Common.vb
-CREATE TABLE V_Inventory_Issued (
-    SerialNbr varchar(20) NULL,
-    ReturnedDate datetime NULL,
-    ReturnedReason varchar(135) NULL,
-    IssuedDate datetime NULL,
-    CustomerId int NULL,
-    BFCounselorFirstName varchar(20) NULL,
-    BFCounselorLastName varchar(25) NULL,
-    BFCounselorMI varchar(1) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    Class varchar(2) NULL,
-    SubClass varchar(2) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    ManufacturerBrandTypeId int NULL,
-    Quantity int NULL,
-    SubClassUse varchar(1) NULL,
-    SubClassType varchar(1) NULL,
-    ActDelivDate datetime NULL,
-    HouseholdAddress varchar(50) NULL,
-    HouseholdCity varchar(30) NULL,
-    HouseholdState varchar(2) NULL,
-    HouseholdZip varchar(9) NULL,
-    Telephone varchar(10) NULL,
-    StateWicId varchar(8) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    NonWicWomanID int NULL,
-    BFCounselorId int NULL
-);
-
--- V_INVENTORY_ISSUED_NON_TRACKED_ITEMS (a view in the product; a table here): Mapping/Common.vb
-CREATE TABLE V_INVENTORY_ISSUED_NON_TRACKED_ITEMS (
-    StateWicId varchar(8) NULL,
-    IssuedDate datetime NULL,
-    CustomerId int NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    Class varchar(2) NULL,
-    SubClass varchar(2) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    ManufacturerBrandTypeId int NULL,
-    SubClassUse varchar(1) NULL,
-    SubClassType varchar(1) NULL,
-    Quantity int NULL
-);
-
--- V_INVENTORY_RETURNED_TO_MANUFACTURER (a view in the product; a table here): Mapping/BreastpumpReturnedToManufacturerListItemMapping.vb
-CREATE TABLE V_INVENTORY_RETURNED_TO_MANUFACTURER (
-    RETURNEDTOMANUFACTURERDATE datetime NULL,
-    ReturnedReason varchar(135) NULL,
-    Notes varchar(400) NULL,
-    StateWicId varchar(8) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    Class varchar(2) NULL,
-    SubClass varchar(2) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    ManufacturerBrandTypeId int NULL,
-    SubClassUse varchar(1) NULL,
-    SubClassType varchar(1) NULL,
-    SubClassUseDescription varchar(135) NULL,
-    SubClassTypeDescription varchar(135) NULL
-);
-
--- V_SO_BREASTPUMPS_LOANED_LOCATIONS (a view in the product; a table here): Mapping/BreastpumpLoanedLocationMapping.vb
-CREATE TABLE V_SO_BREASTPUMPS_LOANED_LOCATIONS (
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    Servicesiteid varchar(3) NULL,
-    LoanedDate datetime NULL,
-    Name varchar(80) NULL,
-    PumpId varchar(20) NULL,
-    Class varchar(2) NULL,
-    SubClass varchar(2) NULL,
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUse varchar(1) NULL,
-    ServiceSiteName varchar(50) NULL,
-    SubClassType varchar(1) NULL
-);
-
 -- ======== 043_WIC
 
 -- APPOINTMENT: WIC/Calendar/Mapping/AppointmentMapping.vb
@@ -1872,49 +1769,6 @@ CREATE TABLE V_COMP_PRE_POST_NATAL_CERT (
     CertEffectiveDate datetime NULL
 );
 
--- V_DUAL_ENROLLMENT (a view in the product; a table here): Mapping/DualEnrollmentListItemMapping.vb
-CREATE TABLE V_DUAL_ENROLLMENT (
-    AGENCYID1 varchar(3) NULL,
-    AGENCYNAME1 varchar(50) NULL,
-    SERVICESITEID1 varchar(3) NULL,
-    STATEWICID1 varchar(8) NULL,
-    WICSTATUS1 varchar(1) NULL,
-    CERTSTARTDATE1 datetime NULL,
-    CERTEFFECTIVEDATE1 datetime NULL,
-    GENDER1 varchar(1) NULL,
-    DATEOFBIRTH1 datetime NULL,
-    LIVFSTR1 varchar(1) NULL,
-    WEIGHTPOUNDS1 int NULL,
-    WEIGHTOUNCES1 int NULL,
-    LASTNAME1 varchar(25) NULL,
-    FIRSTNAME1 varchar(20) NULL,
-    MIDDLEINITIAL1 varchar(1) NULL,
-    AUTHLASTNAME1 varchar(25) NULL,
-    AUTHFIRSTNAME1 varchar(20) NULL,
-    AUTHMIDINIT1 varchar(1) NULL,
-    ADDRESS1 varchar(50) NULL,
-    CITY1 varchar(30) NULL,
-    AGENCYID2 varchar(3) NULL,
-    SERVICESITEID2 varchar(3) NULL,
-    STATEWICID2 varchar(8) NULL,
-    WICSTATUS2 varchar(1) NULL,
-    CERTSTARTDATE2 datetime NULL,
-    CERTEFFECTIVEDATE2 datetime NULL,
-    GENDER2 varchar(1) NULL,
-    DATEOFBIRTH2 datetime NULL,
-    LIVFSTR2 varchar(1) NULL,
-    POUNDS2 int NULL,
-    OUNCES2 int NULL,
-    LASTNAME2 varchar(25) NULL,
-    FIRSTNAME2 varchar(20) NULL,
-    MIDDLEINITIAL2 varchar(1) NULL,
-    AUTHLASTNAME2 varchar(25) NULL,
-    AUTHFIRSTNAME2 varchar(20) NULL,
-    AUTHMIDINIT2 varchar(1) NULL,
-    ADDRESS2 varchar(50) NULL,
-    CITY2 varchar(30) NULL,
-    DUALENROLLPRINTCYM int NULL
-);
 
 -- V_DUAL_PARTICIPATION: the query text of the dual participation file (044 CaseLoadManager.GetDualParticipationFileItems
 -- fills [FROMDATE] and [TODATE], short dates): each benefit set redeemed (paid) whose first day to use falls in the
@@ -7601,6 +7455,44 @@ FROM DUPLICATEENROLLPARTICIPATION d
 LEFT JOIN AGENCY a ON a.AGENCYID = d.PARTAGENCYID
 LEFT JOIN SERVICESITE s ON s.AGENCYID = d.PARTAGENCYID AND s.SERVICESITEID = d.PARTSERVICESITEID;
 
+-- V_DUAL_ENROLLMENT: 044 Mapping/DualEnrollmentListItemMapping.vb (CaseLoadManager.GetDualEnrollmentItems by
+-- DUALENROLLPRINTCYM, the Dual Enrollment entry of the state office report list). In the product a view: each pair of
+-- participants found enrolled twice (DUPLICATEENROLLPARTICIPATION) with, for each side, the member's clinic, category,
+-- current certification (CERTCONTACT), latest weight (ANTHROPCONTACT), household's authorized representative, address
+-- and municipality, as GetDualPartcipationCasesItems reads the same pairs.
+CREATE VIEW V_DUAL_ENROLLMENT AS
+SELECT m1.AGENCYID AS AGENCYID1, a1.NAME AS AGENCYNAME1, m1.SERVICESITEID AS SERVICESITEID1, d.STATEWICID1 AS STATEWICID1,
+       m1.WICSTATUS AS WICSTATUS1, c1.CERTSTARTDATE AS CERTSTARTDATE1, c1.CERTEFFECTIVEDATE AS CERTEFFECTIVEDATE1,
+       m1.GENDER AS GENDER1, m1.DATEOFBIRTH AS DATEOFBIRTH1,
+       CASE WHEN m1.WICSTATUS IN ('B', 'P', 'N') THEN '' ELSE IFNULL(m1.FOSTERPARENTS, '') END AS LIVFSTR1,
+       an1.WEIGHTPOUNDS AS WEIGHTPOUNDS1, an1.WEIGHTOUNCES AS WEIGHTOUNCES1,
+       d.LASTNAME1 AS LASTNAME1, d.FIRSTNAME1 AS FIRSTNAME1, d.MIDDLEINITIAL1 AS MIDDLEINITIAL1,
+       h1.AUTHREPLASTNAME AS AUTHLASTNAME1, h1.AUTHREPFIRSTNAME AS AUTHFIRSTNAME1, h1.AUTHREPMIDDLEINITIAL AS AUTHMIDINIT1,
+       h1.ADDRESS AS ADDRESS1, l1.NAME AS CITY1,
+       m2.AGENCYID AS AGENCYID2, m2.SERVICESITEID AS SERVICESITEID2, d.STATEWICID2 AS STATEWICID2,
+       m2.WICSTATUS AS WICSTATUS2, c2.CERTSTARTDATE AS CERTSTARTDATE2, c2.CERTEFFECTIVEDATE AS CERTEFFECTIVEDATE2,
+       m2.GENDER AS GENDER2, m2.DATEOFBIRTH AS DATEOFBIRTH2,
+       CASE WHEN m2.WICSTATUS IN ('B', 'P', 'N') THEN '' ELSE IFNULL(m2.FOSTERPARENTS, '') END AS LIVFSTR2,
+       an2.WEIGHTPOUNDS AS POUNDS2, an2.WEIGHTOUNCES AS OUNCES2,
+       d.LASTNAME2 AS LASTNAME2, d.FIRSTNAME2 AS FIRSTNAME2, d.MIDDLEINITIAL2 AS MIDDLEINITIAL2,
+       h2.AUTHREPLASTNAME AS AUTHLASTNAME2, h2.AUTHREPFIRSTNAME AS AUTHFIRSTNAME2, h2.AUTHREPMIDDLEINITIAL AS AUTHMIDINIT2,
+       h2.ADDRESS AS ADDRESS2, l2.NAME AS CITY2,
+       d.DUALENROLLPRINTCYM AS DUALENROLLPRINTCYM
+FROM DUPLICATEENROLLPARTICIPATION d
+LEFT JOIN MEMBER m1 ON m1.STATEWICID = d.STATEWICID1
+LEFT JOIN HOUSEHOLD h1 ON h1.HOUSEHOLDID = m1.HOUSEHOLDID
+LEFT JOIN LOCALMUNICIPALITY l1 ON l1.LOCALMUNICIPALITYID = h1.LOCALMUNICIPALITYID
+LEFT JOIN CERTCONTACT c1 ON c1.CERTIFICATIONID = m1.CERTIFICATIONID
+LEFT JOIN ANTHROPCONTACT an1 ON an1.STATEWICID = d.STATEWICID1
+     AND an1.MEASUREMENTDATE = (SELECT MAX(b.MEASUREMENTDATE) FROM ANTHROPCONTACT b WHERE b.STATEWICID = d.STATEWICID1)
+LEFT JOIN MEMBER m2 ON m2.STATEWICID = d.STATEWICID2
+LEFT JOIN HOUSEHOLD h2 ON h2.HOUSEHOLDID = m2.HOUSEHOLDID
+LEFT JOIN LOCALMUNICIPALITY l2 ON l2.LOCALMUNICIPALITYID = h2.LOCALMUNICIPALITYID
+LEFT JOIN CERTCONTACT c2 ON c2.CERTIFICATIONID = m2.CERTIFICATIONID
+LEFT JOIN ANTHROPCONTACT an2 ON an2.STATEWICID = d.STATEWICID2
+     AND an2.MEASUREMENTDATE = (SELECT MAX(b.MEASUREMENTDATE) FROM ANTHROPCONTACT b WHERE b.STATEWICID = d.STATEWICID2)
+LEFT JOIN AGENCY a1 ON a1.AGENCYID = m1.AGENCYID;
+
 -- V_PendingCertifications (a view in the product; a table here): Mapping/PendingCertificationListItemMapping.vb
 CREATE TABLE V_PendingCertifications (
     STATEWICID varchar(8) NULL,
@@ -12225,6 +12117,99 @@ LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
 LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
 LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
 LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
+
+-- V_Inventory_Issued, V_INVENTORY_ISSUED_NON_TRACKED_ITEMS, V_INVENTORY_RETURNED_TO_MANUFACTURER,
+-- V_SO_BREASTPUMPS_LOANED_LOCATIONS: 042 Mapping/Common.vb (BreastpumpIssueListItemMapping, BFSupplyIssueListItemMapping),
+-- BreastpumpIssueToBFCounselorsListItemMapping, BreastpumpReturnedToManufacturerListItemMapping,
+-- BreastpumpLoanedLocationMapping (BreastFeedingManager.GetBreastpumpIssueListItems by agency and site, sub class use and
+-- type, issue dates, a StateWicId; GetBFSupplyIssueListItems by site and issue dates;
+-- GetBreastpumpIssueToBFCounselorsListItems with a BFCounselorId; GetBreastpumpReturnedToManufacturerListItems by class,
+-- sub class, use, type, return dates, site; GetBreastpumpLoanedLocations by site: the state office's breast pump
+-- reports). In the product views. Each issue of an item (INVENTORYISSUED) of tracked (V_Inventory_Issued, the serial
+-- number of INVENTORYITEM) or untracked inventory (V_INVENTORY_ISSUED_NON_TRACKED_ITEMS), with its product named as in
+-- V_BP_INVENTORY_DETAIL, the customer it went to (CUSTOMER: a participant, MEMBER and HOUSEHOLD; an outreach woman,
+-- NonWicWoman; a counselor, BFCOUNSELOR), and the clinic: the participant's, else the one of the item's inventory
+-- location (INVENTORYLOCATION, LOCATION); the return reason is its INVRETURNRSN description. Returned to the manufacturer:
+-- the issues returned with a returned item (INVENTORYISSUED.RETURNEDITEMID, INVENTORYRETURNEDITEM: its date and notes).
+-- Loaned to locations: each item (INVENTORYITEM) on loan (status L) from its inventory location, since its status date.
+CREATE VIEW V_Inventory_Issued AS
+SELECT it.SERIALNBR AS SerialNbr, ii.RETURNEDDATE AS ReturnedDate, COALESCE(rr.DESCRIPTION, ii.RETURNEDREASONCD) AS ReturnedReason,
+       ii.ISSUEDDATE AS IssuedDate, ii.CUSTOMERID AS CustomerId, bc.FIRSTNAME AS BFCounselorFirstName,
+       bc.LASTNAME AS BFCounselorLastName, bc.MIDDLEINITIAL AS BFCounselorMI,
+       COALESCE(mb.AGENCYID, l.AgencyID) AS AgencyId, ag.NAME AS AgencyName,
+       COALESCE(mb.SERVICESITEID, l.ServiceSiteID) AS ServiceSiteId, ss.SERVICESITENAME AS ServiceSiteName,
+       p.CLASS AS Class, p.SUBCLASS AS SubClass, m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.MANUFACTURERBRANDTYPEID AS ManufacturerBrandTypeId, ii.QUANTITY AS Quantity, p.SUBCLASSUSE AS SubClassUse,
+       p.SUBCLASSTYPE AS SubClassType, NULL AS ActDelivDate, COALESCE(h.MAILADDRESS, w.MailAddress) AS HouseholdAddress,
+       COALESCE(h.MAILCITY, w.MailCity) AS HouseholdCity, COALESCE(h.MAILSTATE, w.MailState) AS HouseholdState,
+       COALESCE(h.MAILZIP, w.MailZip) AS HouseholdZip, COALESCE(h.TELEPHONE1, w.Telephone1) AS Telephone,
+       cu.STATEWICID AS StateWicId, COALESCE(mb.FIRSTNAME, w.FirstName) AS FirstName,
+       COALESCE(mb.LASTNAME, w.LastName) AS LastName, COALESCE(mb.MIDDLEINITIAL, w.MiddleInitial) AS MiddleInitial,
+       cu.NONWICWOMANID AS NonWicWomanID, cu.BFCOUNSELORID AS BFCounselorId
+FROM INVENTORYISSUED ii
+JOIN INVENTORY inv ON inv.INVENTORYID = ii.INVENTORYID AND inv.ISTRACKED = 'Y'
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+LEFT JOIN INVENTORYITEM it ON it.INVENTORYITEMID = ii.INVENTORYITEMID
+LEFT JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = it.INVENTORYLOCATIONID
+LEFT JOIN LOCATION l ON l.LocationID = il.LOCATIONID
+LEFT JOIN CUSTOMER cu ON cu.CUSTOMERID = ii.CUSTOMERID
+LEFT JOIN MEMBER mb ON mb.STATEWICID = cu.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = mb.HOUSEHOLDID
+LEFT JOIN NonWicWoman w ON w.NonWicWomanId = cu.NONWICWOMANID
+LEFT JOIN BFCOUNSELOR bc ON bc.BFCOUNSELORID = cu.BFCOUNSELORID
+LEFT JOIN AGENCY ag ON ag.AGENCYID = COALESCE(mb.AGENCYID, l.AgencyID)
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = COALESCE(mb.AGENCYID, l.AgencyID) AND ss.SERVICESITEID = COALESCE(mb.SERVICESITEID, l.ServiceSiteID)
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY rr ON rr.CATEGORY = 'INVRETURNRSN' AND rr.EXTERNALID = ii.RETURNEDREASONCD;
+CREATE VIEW V_INVENTORY_ISSUED_NON_TRACKED_ITEMS AS
+SELECT cu.STATEWICID AS StateWicId, ii.ISSUEDDATE AS IssuedDate, ii.CUSTOMERID AS CustomerId,
+       COALESCE(mb.FIRSTNAME, w.FirstName) AS FirstName, COALESCE(mb.LASTNAME, w.LastName) AS LastName,
+       COALESCE(mb.MIDDLEINITIAL, w.MiddleInitial) AS MiddleInitial, mb.AGENCYID AS AgencyId, ag.NAME AS AgencyName,
+       mb.SERVICESITEID AS ServiceSiteId, ss.SERVICESITENAME AS ServiceSiteName, p.CLASS AS Class, p.SUBCLASS AS SubClass,
+       m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.MANUFACTURERBRANDTYPEID AS ManufacturerBrandTypeId, p.SUBCLASSUSE AS SubClassUse, p.SUBCLASSTYPE AS SubClassType,
+       ii.QUANTITY AS Quantity
+FROM INVENTORYISSUED ii
+JOIN INVENTORY inv ON inv.INVENTORYID = ii.INVENTORYID AND COALESCE(inv.ISTRACKED, 'N') <> 'Y'
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+LEFT JOIN CUSTOMER cu ON cu.CUSTOMERID = ii.CUSTOMERID
+LEFT JOIN MEMBER mb ON mb.STATEWICID = cu.STATEWICID
+LEFT JOIN NonWicWoman w ON w.NonWicWomanId = cu.NONWICWOMANID
+LEFT JOIN AGENCY ag ON ag.AGENCYID = mb.AGENCYID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = mb.AGENCYID AND ss.SERVICESITEID = mb.SERVICESITEID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID;
+CREATE VIEW V_INVENTORY_RETURNED_TO_MANUFACTURER AS
+SELECT r.RETURNEDDATE AS RETURNEDTOMANUFACTURERDATE, i.ReturnedReason AS ReturnedReason, r.NOTES AS Notes,
+       i.StateWicId AS StateWicId, i.FirstName AS FirstName, i.LastName AS LastName, i.MiddleInitial AS MiddleInitial,
+       i.AgencyId AS AgencyId, i.AgencyName AS AgencyName, i.ServiceSiteId AS ServiceSiteId, i.ServiceSiteName AS ServiceSiteName,
+       i.Class AS Class, i.SubClass AS SubClass, i.ManufacturerName AS ManufacturerName, i.Brand AS Brand, i.BrandType AS BrandType,
+       i.ManufacturerBrandTypeId AS ManufacturerBrandTypeId, i.SubClassUse AS SubClassUse, i.SubClassType AS SubClassType,
+       COALESCE(su.DESCRIPTION, i.SubClassUse) AS SubClassUseDescription, COALESCE(st.DESCRIPTION, i.SubClassType) AS SubClassTypeDescription
+FROM INVENTORYISSUED ii
+JOIN INVENTORYRETURNEDITEM r ON r.INVENTORYRETURNEDITEMID = ii.RETURNEDITEMID
+JOIN V_Inventory_Issued i ON i.CustomerId = ii.CUSTOMERID AND i.IssuedDate = ii.ISSUEDDATE AND i.SerialNbr IS r.SERIALNBR
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = i.SubClassUse
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = i.SubClassType;
+CREATE VIEW V_SO_BREASTPUMPS_LOANED_LOCATIONS AS
+SELECT l.AgencyID AS AgencyId, ag.NAME AS AgencyName, l.ServiceSiteID AS Servicesiteid, it.STATUSDATE AS LoanedDate,
+       it.LOANEDLOCATION AS Name, it.SERIALNBR AS PumpId, p.CLASS AS Class, p.SUBCLASS AS SubClass, m.NAME AS ManufacturerName,
+       b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType, p.SUBCLASSUSE AS SubClassUse, ss.SERVICESITENAME AS ServiceSiteName,
+       p.SUBCLASSTYPE AS SubClassType
+FROM INVENTORYITEM it
+JOIN INVENTORY inv ON inv.INVENTORYID = it.INVENTORYID
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = it.INVENTORYLOCATIONID
+JOIN LOCATION l ON l.LocationID = il.LOCATIONID
+LEFT JOIN AGENCY ag ON ag.AGENCYID = l.AgencyID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = l.AgencyID AND ss.SERVICESITEID = l.ServiceSiteID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+WHERE it.STATUS = 'L';
 
 -- P6 waiting list (062 frmWaitingListManager; 055 ParticipantManager.GetWaitingListItems / GetWaitingListActivationListItems):
 -- the two views the product has, replacing their stand-in tables. An entry is on the list while its REASONREMOVED is
