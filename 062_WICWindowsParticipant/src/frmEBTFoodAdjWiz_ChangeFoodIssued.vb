@@ -911,7 +911,8 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
     Private Sub LoadGrid()
 
         Try
-            dgv.RowTemplate.Height = 17
+            ' A row is never lower than its text: a line that does not fit whole is not drawn under Mono.
+            dgv.RowTemplate.Height = Math.Max(17, dgv.Font.Height + 6)
             dgv.DataSource = Me.mList
             SetupGrid()
         Catch ex As Exception
