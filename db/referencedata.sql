@@ -2197,6 +2197,9 @@ INSERT INTO InterviewQuestion (InterviewID, InterviewQuestionID, QuestionType, A
     (1, 2, 'MC', 'SR', 2, 2, 0, '2000-01-01', NULL, 2, 'clinic1', '2024-01-01');
 INSERT INTO InterviewAnswer (InterviewID, InterviewQuestionID, InterviewAnswerID, NextInterviewQuestionID, InterviewTextID, RequireComment, Active, SortValue, CreateUserID, CreateDtTm) VALUES
     (1, 1, 1, NULL, NULL, 0, 1, 1, 'clinic1', '2024-01-01'), (1, 2, 1, NULL, 3, 0, 1, 1, 'clinic1', '2024-01-01'), (1, 2, 2, NULL, 4, 0, 1, 2, 'clinic1', '2024-01-01');
+-- The last keys handed out past the assessment's rows (GetNextInterviewAgencyID / NameID / TextID, GetNextValue): a
+-- question, name or text added in System Administration takes the next one.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Interview', 1), ('InterviewAgency', 5), ('InterviewName', 2), ('InterviewText', 4), ('InterviewQuestion', 2), ('InterviewAnswer', 2);
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('AnswerType', 'T/F', 'True/False', 3, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('AnswerType', 'Y/N', 'Yes/No', 4, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('AnswerNextAction', '1', 'Next question', 1, 'Y', 'Y', 'N');
