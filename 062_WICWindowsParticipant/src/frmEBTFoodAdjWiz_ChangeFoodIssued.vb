@@ -1031,7 +1031,7 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
                 ' column's current index.
                 Case dgv.Columns(frmEBTFoodAdjWiz_ChangeFoodIssued.DgvColumns.Amount_to_Change).Index
                     Dim curVal As Decimal = dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
-                    Dim nudc As NumericUpDownCell = New NumericUpDownCell
+                    Dim nudc As NumericUpDownCell = dgv.Rows(e.RowIndex).Cells(e.ColumnIndex)
                     nudc.DecimalPlaces = GetDecimalPlaces(dgv.Rows(e.RowIndex).Cells(frmEBTFoodAdjWiz_ChangeFoodIssued.DgvColumns.Inc_Qty).Value)
                     nudc.Increment = dgv.Rows(e.RowIndex).Cells(frmEBTFoodAdjWiz_ChangeFoodIssued.DgvColumns.Inc_Qty).Value
                     nudc.Value = curVal
@@ -1041,8 +1041,6 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
                     nudc.Maxvalue = CDec(dgv.Rows(e.RowIndex).Cells(frmEBTFoodAdjWiz_ChangeFoodIssued.DgvColumns.Amount_Issued).Value - dgv.Rows(e.RowIndex).Cells(frmEBTFoodAdjWiz_ChangeFoodIssued.DgvColumns.Min_Qty).Value)
                     nudc.Minvalue = 0
                     nudc.FormatString = GetFormatString(dgv.Rows(e.RowIndex).Cells(frmEBTFoodAdjWiz_ChangeFoodIssued.DgvColumns.Inc_Qty).Value)
-                    dgv.Rows(e.RowIndex).Cells(frmEBTFoodAdjWiz_ChangeFoodIssued.DgvColumns.Amount_to_Change) = nudc
-                    dgv.Rows(e.RowIndex).Cells(frmEBTFoodAdjWiz_ChangeFoodIssued.DgvColumns.Amount_to_Change).Style = styWhite
                     ' The cell value is not committed until editing ends, so this polls every 300
                     ' ms to enable OK while the user types. CellEndEdit stops it.
                     mTimer.Interval = 300
