@@ -913,7 +913,7 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
         Try
             ' A row is never lower than its text: a line that does not fit whole is not drawn under Mono.
             dgv.RowTemplate.Height = Math.Max(17, dgv.Font.Height + 6)
-            dgv.DataSource = New System.ComponentModel.BindingList(Of clsBenefit)(Me.mList)
+            dgv.DataSource = New System.ComponentModel.BindingList(Of clsBenefit)(Me.mList) With {.AllowNew = False}
             SetupGrid()
         Catch ex As Exception
             HandleException(ex, Me.Text)
