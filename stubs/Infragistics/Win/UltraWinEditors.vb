@@ -93,6 +93,9 @@ Namespace Infragistics.Win.UltraWinEditors
             Minimum = -1000000000000D
             Maximum = 1000000000000D
             TextAlign = HorizontalAlignment.Right
+            ' The text part is docked before the spin buttons, which it would otherwise lie under (Mono laid it out over
+            ' the whole box: right-aligned, "75.50" showed as "75" and a narrow box's "10" not at all).
+            Controls.SetChildIndex(Controls.OfType(Of TextBox)().First(), 0)
         End Sub
 
         Public Property Appearance() As Appearance
