@@ -111,8 +111,8 @@ Public Class RefUtilStateJobTests
 
     <Fact>
     Public Sub TheUPCFilesAreExportedSentAndThePreviousVersionRestored()
-        ' U1 UPC List: Export (the file's records), Send UPC File to EBT System (both files sent), Import replacing the UPCs,
-        ' then Restore Previous UPC Version.
+        ' U1 UPC List: Export (the file's records), Send UPC File to EBT System (both files sent), Import replacing the UPCs
+        ' (the milk of APL type 1), then Restore Previous UPC Version.
         Dim export As New WIC.FoodInstruments.dsNationalUPCFile
         export.ReadXml(New IO.StringReader(ServiceInstance.FoodInstrumentServices().LoadNationalUPCFile()))
         Dim milk As WIC.FoodInstruments.dsNationalUPCFile.UPCFileExportRow = export.UPCFileExport.Single(Function(r) r.UPC_PLU = "11110000201")
@@ -123,6 +123,7 @@ Public Class RefUtilStateJobTests
             Assert.False(New Ralrivel.PrineTix.QUALATIATransactionOutcome(outcome).HasErrors)
         Next
 
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO EBTUPCAPLTYPE (UPCCD, STATECD, APLTYPE) VALUES ('11110000201', 'ZZ', 1)")
         Dim path As String = IO.Path.GetTempFileName()
         IO.File.WriteAllText(path, "D10000010100000011110000301" & "Greek yogurt, 32 oz".PadRight(50) & "02" & "Cereal".PadRight(50) & "001" & "Whole grain cereal".PadRight(50) & "OZ".PadRight(10) & "0320003200" & "Ounce".PadRight(50) & "00045901" & "".PadRight(15) & "2026010120991231111N")
         Dim replacement As WIC.FoodInstruments.dsNationalUPCFile = CType(GetType(WicRefUtil.frmUPCImport).GetMethod("ReadNationalUPCFile", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {path}), WIC.FoodInstruments.dsNationalUPCFile)
@@ -130,6 +131,8 @@ Public Class RefUtilStateJobTests
         Dim versions As DataSet = ServiceInstance.FoodInstrumentServices().GetEbtAuthorizedUpcHistoryDates()
         ServiceInstance.FoodInstrumentServices().RestoreNationalUPCFile(CDate(versions.Tables(0).Rows(0)(0)))
         Assert.Equal(#1/1/2050#, CDate(mServices.NewCentralHelper().ExecuteScalar("SELECT ENDDATE FROM EbtAuthorizedUpc WHERE UPCCD = '11110000201'")))
+        ' The APL types kept with that version come back too (the restore empties EBTUPCAPLTYPE and refills it from the version).
+        Assert.Equal("1", CStr(mServices.NewCentralHelper().ExecuteScalar("SELECT group_concat(APLTYPE) FROM EBTUPCAPLTYPE WHERE UPCCD = '11110000201'")))
     End Sub
 
 End Class

@@ -97,8 +97,21 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function RestoreNationalUPCFile(ByVal restoreDate As Date) As String
             Dim upcFile As New WIC.FoodInstruments.NationalUPCFile(New WIC.FoodInstruments.dsNationalUPCFile())
             upcFile.RestoreUpcData(restoreDate)
-            upcFile.RestoreAplTypeData(restoreDate)
+            upcFile.RestoreAplTypeData(AplTypeVersionKeptWith(restoreDate))
             Return ""
+        End Function
+
+        ''' <summary>The time of the APL types' version kept with the UPCs' version given: the import keeps each by its own
+        ''' GETDATE() (050 BackupExistingUpcData, then BackupExistingAplTypeData), so the first APL version from the UPCs'
+        ''' time and before the next UPC version; the UPCs' time when none was kept (no APL types then).</summary>
+        Private Function AplTypeVersionKeptWith(ByVal upcVersion As Date) As Date
+            Dim version As New DataTable()
+            Using command As New SqlClient.SqlCommand("SELECT MIN(SAVEDDTTM) FROM EBTUPCAPLTYPEHISTORY WHERE SAVEDDTTM >= @upcVersion AND SAVEDDTTM < " &
+                    "COALESCE((SELECT MIN(SAVEDDTTM) FROM EBTAUTHORIZEDUPCHISTORY WHERE SAVEDDTTM > @upcVersion), '9999-12-31')", CType(DBHelper.DatabaseConnection, SqlClient.SqlConnection))
+                command.Parameters.AddWithValue("@upcVersion", upcVersion)
+                Call New SqlClient.SqlDataAdapter(command).Fill(version)
+            End Using
+            Return If(IsDBNull(version.Rows(0)(0)), upcVersion, CDate(version.Rows(0)(0)))
         End Function
 
         ''' <summary>The authorized UPCs as the national UPC file's records (066 frmUPCs writes them out): amounts in hundredths,
