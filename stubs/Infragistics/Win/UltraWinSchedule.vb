@@ -985,6 +985,8 @@ Namespace Infragistics.Win.UltraWinSchedule
                 Dim d As DateTime = value.FirstDate
                 If d < MinDate Then d = MinDate
                 If d > MaxDate Then d = MaxDate
+                ' The real control moves only the months shown: an active day among them stays active.
+                If mInfo IsNot Nothing AndAlso mInfo.ActiveDay.Date >= d AndAlso mInfo.ActiveDay.Date <= MaxDate AndAlso mInfo.ActiveDay.Date < value.FirstDate.AddMonths(MonthDimensions.Width * MonthDimensions.Height) Then d = mInfo.ActiveDay.Date
                 SetDate(d)
             End Set
         End Property
@@ -1032,7 +1034,7 @@ Namespace Infragistics.Win.UltraWinSchedule
             ApplyLook()
         End Sub
 
-        ''' <summary>A click on the months raises Click, as the real control does (Mono's MonthCalendar raises none).</summary>
+        ''' <summary>A click on the months raises Click at the button's release, after the press made the day clicked active, as the real control does (Mono's MonthCalendar raises none).</summary>
         Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
             MyBase.OnMouseUp(e)
             If e.Button = MouseButtons.Left Then OnClick(e)
