@@ -117,7 +117,7 @@ Partial Class frmFoodPrescriptionEditItem
         Me.lblPhysician.ForeColor = System.Drawing.SystemColors.Highlight
         Me.lblPhysician.Location = New System.Drawing.Point(105, 122)
         Me.lblPhysician.Name = "lblPhysician"
-        Me.lblPhysician.Size = New System.Drawing.Size(231, 12)
+        Me.lblPhysician.Size = New System.Drawing.Size(231, 13)
         Me.lblPhysician.TabIndex = 18
         Me.lblPhysician.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -135,7 +135,7 @@ Partial Class frmFoodPrescriptionEditItem
         Me.lblEndDate.ForeColor = System.Drawing.SystemColors.Highlight
         Me.lblEndDate.Location = New System.Drawing.Point(255, 24)
         Me.lblEndDate.Name = "lblEndDate"
-        Me.lblEndDate.Size = New System.Drawing.Size(65, 12)
+        Me.lblEndDate.Size = New System.Drawing.Size(65, 13)
         Me.lblEndDate.TabIndex = 16
         Me.lblEndDate.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -144,7 +144,7 @@ Partial Class frmFoodPrescriptionEditItem
         Me.lblStartDate.ForeColor = System.Drawing.SystemColors.Highlight
         Me.lblStartDate.Location = New System.Drawing.Point(107, 24)
         Me.lblStartDate.Name = "lblStartDate"
-        Me.lblStartDate.Size = New System.Drawing.Size(65, 12)
+        Me.lblStartDate.Size = New System.Drawing.Size(65, 13)
         Me.lblStartDate.TabIndex = 15
         Me.lblStartDate.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -161,7 +161,7 @@ Partial Class frmFoodPrescriptionEditItem
         '
         Me.lblSpecialStartDate.Location = New System.Drawing.Point(46, 24)
         Me.lblSpecialStartDate.Name = "lblSpecialStartDate"
-        Me.lblSpecialStartDate.Size = New System.Drawing.Size(56, 12)
+        Me.lblSpecialStartDate.Size = New System.Drawing.Size(56, 13)
         Me.lblSpecialStartDate.TabIndex = 0
         Me.lblSpecialStartDate.Text = "Start Date"
         Me.lblSpecialStartDate.TextAlign = System.Drawing.ContentAlignment.MiddleRight

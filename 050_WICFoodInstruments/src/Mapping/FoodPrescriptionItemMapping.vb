@@ -23,9 +23,8 @@ Namespace Mapping
                 .Add(New FieldMapping("SpecialRxEndDate", "SPECIALRXEND", False, "Date", DataType.DateTime, 0))
                 ' Boolean stored in a one-character column.
                 .Add(New FieldMapping("ReasonGivenVerbally", "VERBALIND", False, "Boolean", DataType.Char, 1))
-                ' Callers bind to the property name exactly as spelled here. Only 10 characters
-                ' are stored.
-                .Add(New FieldMapping("PhysicansName", "PHYSICIANNAME", False, "String", DataType.Char, 10))
+                ' Callers bind to the property name exactly as spelled here.
+                .Add(New FieldMapping("PhysicansName", "PHYSICIANNAME", False, "String", DataType.Char, 50))
                 .Add(New FieldMapping("CreateUserId", "CREATEUSERID", False, "String", DataType.Char, 20, FieldMapping.FieldTypeEnum.Create))
                 .Add(New FieldMapping("CreateDate", "CREATEDTTM", False, "Date", DataType.DateTime, 0, FieldMapping.FieldTypeEnum.CreateDate))
                 .Add(New FieldMapping("ModifyUserId", "MODIFYUSERID", False, "String", DataType.Char, 20, FieldMapping.FieldTypeEnum.Modify))
