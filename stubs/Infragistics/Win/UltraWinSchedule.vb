@@ -667,7 +667,7 @@ Namespace Infragistics.Win.UltraWinSchedule
             Invalidate()
         End Sub
 
-        ''' <summary>The date, or DBNull when empty. Nothing, DBNull and "" empty it.</summary>
+        ''' <summary>The date, or DBNull when empty. Nothing, DBNull, "" and the no-date value (DateTime.MinValue) empty it.</summary>
         Public Shadows Property Value() As Object
             Get
                 If mTyped IsNot Nothing Then
@@ -682,7 +682,7 @@ Namespace Infragistics.Win.UltraWinSchedule
                 Dim wasNull As Boolean = mIsNull
                 Dim old As DateTime = MyBase.Value
                 mTyped = Nothing
-                If v Is Nothing OrElse TypeOf v Is DBNull OrElse (TypeOf v Is String AndAlso CStr(v).Trim() = "") Then
+                If v Is Nothing OrElse TypeOf v Is DBNull OrElse (TypeOf v Is String AndAlso CStr(v).Trim() = "") OrElse (TypeOf v Is DateTime AndAlso CDate(v) = DateTime.MinValue) Then
                     mIsNull = True
                     mOutside = Nothing
                     ShowFormat()
@@ -691,7 +691,7 @@ Namespace Infragistics.Win.UltraWinSchedule
                 End If
                 Dim d As DateTime = CDate(v)
                 If d < MinDate OrElse d > MaxDate Then
-                    ' A date the box cannot show (DateTime.MinValue, say) stays the Value and shows blank.
+                    ' A date the box cannot show (before 1753, say) stays the Value and shows blank.
                     mIsNull = True
                     mOutside = d
                     ShowFormat()
