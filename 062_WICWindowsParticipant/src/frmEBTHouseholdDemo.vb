@@ -1299,7 +1299,8 @@ Partial Public Class frmEBTHouseholdDemo
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Cursor = Cursors.WaitCursor
         Try
-            Me.Close()
+            ' Shown as a dialog, Exit (the Cancel button) closes the window by its DialogResult.
+            If Not Me.Modal Then Me.Close()
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
         Finally

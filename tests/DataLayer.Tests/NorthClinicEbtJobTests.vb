@@ -90,7 +90,8 @@ Public Class NorthClinicEbtJobTests
 
     ''' <summary>
     ''' F7 EBT Household Demographics with an account change not yet sent: Exit asks "Do you want to save your changes?"
-    ''' once, and Yes sends the account to the processor as Send EBT Data does and closes the window.
+    ''' once, and Yes sends the account to the processor as Send EBT Data does and closes the window (issue 60: the
+    ''' dialog's Exit asked twice, its Cancel result and its own Close each raising the closing).
     ''' </summary>
     <Fact>
     Public Sub ExitAnsweredYesSendsTheAccountAndCloses()
@@ -115,15 +116,11 @@ Public Class NorthClinicEbtJobTests
                               End Sub
         Using window As New WIC.Windows.Participant.frmEBTHouseholdDemo()
             window.EBTHouseholdAccount = account
-            window.Show()
+            ' Shown as a dialog, as the folder shows it; Exit clicked once it is up.
+            AddHandler window.Shown, Sub() window.BeginInvoke(New Action(AddressOf CType(window.Controls.Find("btnExit", True)(0), System.Windows.Forms.Button).PerformClick))
             user.Start()
-            window.Close()
-            Dim until As Date = Now.AddSeconds(30)
-            While window.Visible AndAlso Now < until
-                System.Windows.Forms.Application.DoEvents()
-            End While
+            Assert.Equal(System.Windows.Forms.DialogResult.OK, window.ShowDialog())
             user.Stop()
-            Assert.Equal(System.Windows.Forms.DialogResult.OK, window.DialogResult)
         End Using
         Assert.Equal(1, asked)
         Dim loaded As New WIC.Participant.dsEBTHouseholdAccount()
