@@ -24,4 +24,27 @@ Public Class EBTFoodAdjustmentJobTests
         Assert.All(sets, Sub(s) Assert.True(s.EBTISSUANCENBR >= 100, "issuance number " & s.EBTISSUANCENBR))
     End Sub
 
+    ''' <summary>
+    ''' Issue 60 F7: Change a food already issued > Milk, the replacement "Milk, half gallon" > Send EBT Data takes the half
+    ''' gallon with its purchase size (it answered "Unable to load Item Purchase Size.").
+    ''' </summary>
+    <Fact>
+    Public Sub TheHalfGallonIsTakenWithItsPurchaseSize()
+        AddHousehold("10000601")
+        AddMember("20000601", "10000601", "Nora", Today.AddYears(-30), "P")
+        ' A message box the page shows is closed, as the user would.
+        Dim user As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler user.Tick, Sub() System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList().ForEach(Sub(f) f.Close())
+        Using page As New WIC.Windows.Participant.frmEBTFoodAdjWiz_ReplacementFood(WIC.ServiceAgents.Instance.ParticipantServicesAgent().GetParticipant("20000601"), "1")
+            page.Show()
+            Dim foods = CType(page.Controls.Find("cboFoodItem", True)(0), System.Windows.Forms.ComboBox)
+            foods.SelectedIndex = foods.FindStringExact("Milk, half gallon")
+            user.Start()
+            CType(page.Controls.Find("btnSendEbtData", True)(0), System.Windows.Forms.Button).PerformClick()
+            user.Stop()
+            Assert.Equal(System.Windows.Forms.DialogResult.OK, page.DialogResult)
+            Assert.Equal(205, page.ReplacementItemPurchaseSize.DistributionItemId)
+        End Using
+    End Sub
+
 End Class
