@@ -333,8 +333,8 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
                     ReplacementItemWiz.Dispose()
 
                     Me.DoSave()
-                    Me.DialogResult = System.Windows.Forms.DialogResult.OK
                     btnOK.Enabled = False
+                    Me.DialogResult = System.Windows.Forms.DialogResult.OK
                     Me.Close()
                 Else
                     ReplacementItemWiz.Dispose()
