@@ -1234,9 +1234,8 @@ Public Class frmViolationTypes
 
         End If
 
-        ' Column positions follow the order of the Columns.Add calls in SetupGrid. The block also
-        ' runs for any row whose ID is still empty.
-        If e.ColumnIndex = 2 Or dgvViolationTypes.CurrentRow.Cells("ViolationTypeID").Value = "" Then
+        ' Runs for a change of Category, and for any row whose ID is still empty.
+        If dgvViolationTypes.Columns(e.ColumnIndex).Name = ColNames.CategoryDataProperty Or dgvViolationTypes.CurrentRow.Cells("ViolationTypeID").Value = "" Then
 
             Dim cat As String = Me.dgvViolationTypes.Item("Category", e.RowIndex).Value.ToString
             Dim foundFlag As DataRow()
