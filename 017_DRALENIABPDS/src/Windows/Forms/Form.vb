@@ -909,6 +909,7 @@ Public Class Form
             AddHandler DirectCast(ctl, DataGridView).CellFormatting, AddressOf ComboBoxCellFormatting
             AddHandler DirectCast(ctl, DataGridView).CellValueChanged, AddressOf ComboBoxCellValueChanged
             AddHandler DirectCast(ctl, DataGridView).EditingControlShowing, AddressOf ComboBoxEditingControlShowing
+            AddHandler ctl.Validating, AddressOf GridValidating
         ElseIf TypeOf ctl Is NumericUpDown Then
             AddHandler ctl.Validating, AddressOf NumericUpDownValidating
         End If
@@ -972,6 +973,16 @@ Public Class Form
     Private Sub NumericUpDownValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Dim box As NumericUpDown = DirectCast(sender, NumericUpDown), typed As Decimal
         If Decimal.TryParse(box.Text, typed) Then box.Value = Math.Max(box.Minimum, Math.Min(box.Maximum, typed))
+    End Sub
+    ''' <summary>
+    ''' Leaving a grid commits the edit of its current cell and ends the bound row's, as Windows' grid and a window that
+    ''' ends the row's edit at the end of a cell's do (Mono's IsCurrentRowDirty is never set: the row's edit went on, so
+    ''' the violation types' OK found no change and dropped a classification picked).
+    ''' </summary>
+    Private Sub GridValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim grid As DataGridView = DirectCast(sender, DataGridView)
+        If grid.IsCurrentCellInEditMode AndAlso Not grid.EndEdit() Then Exit Sub
+        If grid.CurrentRow IsNot Nothing AndAlso grid.CurrentCellAddress.Y <> grid.NewRowIndex AndAlso TypeOf grid.CurrentRow.DataBoundItem Is System.ComponentModel.IEditableObject Then DirectCast(grid.CurrentRow.DataBoundItem, System.ComponentModel.IEditableObject).EndEdit()
     End Sub
     ''' <summary>
     ''' A click toggles the value the cell had when it was pressed, as the .NET cell does before the window's
