@@ -30,4 +30,29 @@ Public Class GroupClassRosterJobTests
         Dim rows = manager.GetClassEnrollmentReportData("5501").Tables(0).Rows.Cast(Of DataRow)()
         Assert.Equal({"Ava Lee:Healthy eating:1045", "Mia Lee:Healthy eating:1045"}, rows.Select(Function(r) r("FirstName") & " " & r("LastName") & ":" & r("ClassTopic") & ":" & CDate(r("ClassEnd")).ToString("HHmm")).OrderBy(Function(s) s))
     End Sub
+
+    ''' <summary>P8 Group Class Roster, OK on a day with no class (today): the window says so and stays open for another day
+    ''' (issue 61's walk: Mono closed it as OK's own DialogResult was set, before btnOk_Click's reset to None).</summary>
+    <Fact>
+    Public Sub OkOnADayWithNoClassSaysSoAndKeepsTheRosterOpen()
+        Dim told As Integer, stillOpen As Boolean
+        Using roster As New WIC.Windows.Calendar.frmGenerateClassRoster With {.AgencyId = "010"}, user As New System.Windows.Forms.Timer With {.Interval = 300}
+            ' The user clicks OK once the window is up, answers the message, then closes the window.
+            AddHandler roster.Shown, Sub() roster.BeginInvoke(New Action(AddressOf CType(roster.Controls.Find("btnOk", True)(0), System.Windows.Forms.Button).PerformClick))
+            AddHandler user.Tick, Sub()
+                                      Dim box = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().FirstOrDefault(Function(f) f.GetType().Name.Contains("MessageBox"))
+                                      If box IsNot Nothing Then
+                                          told += 1
+                                          box.Controls.OfType(Of System.Windows.Forms.Button)().First().PerformClick()
+                                      ElseIf told > 0 AndAlso roster.Visible Then
+                                          stillOpen = True
+                                          CType(roster.Controls.Find("btnClose", True)(0), System.Windows.Forms.Button).PerformClick()
+                                      End If
+                                  End Sub
+            user.Start()
+            roster.ShowDialog()
+        End Using
+        Assert.Equal(1, told)
+        Assert.True(stillOpen)
+    End Sub
 End Class

@@ -231,7 +231,6 @@ Partial Class frmGenerateClassRoster
         '
         'btnOk
         '
-        Me.btnOk.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOk.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnOk.Location = New System.Drawing.Point(400, 448)
         Me.btnOk.Name = "btnOk"

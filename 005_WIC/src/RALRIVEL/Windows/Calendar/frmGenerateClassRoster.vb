@@ -597,8 +597,8 @@ Public Class frmGenerateClassRoster
 
         Try
 
-            ' btnOk carries DialogResult OK. Setting None keeps the dialog open when there is
-            ' nothing to print.
+            ' Only a printed roster sets OK, which closes the dialog; btnOk has no DialogResult of its
+            ' own, as Mono closes a modal form as soon as its button sets one.
             If Me.dgGroupClasses.RowCount = 0 OrElse Me.dgGroupClasses.SelectedRowCount = 0 Then
 
                 MsgBox("No group education class is scheduled for selected clinic and day.", MsgBoxStyle.Information, Me.Text)
@@ -607,6 +607,7 @@ Public Class frmGenerateClassRoster
             Else
 
                 GenerateGroupClassRoster()
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
             End If
 
