@@ -15,23 +15,40 @@ Public Class AppointmentDayClickJobTests
 
     <Fact>
     Public Sub ADayClickedAWeekOnBecomesTheActiveDayAndItsSlotsLoad()
-        AddHousehold("61000001")
-        AddMember("61000011", "61000001", "Maria", Today.AddYears(-27), "P")
         Dim day As Date = Enumerable.Range(7, 7).Select(Function(n) Today.AddDays(n)).First(Function(d) d.DayOfWeek = DayOfWeek.Tuesday)
+        ClickCalendar("61000001", Function(hit) hit.HitArea = MonthCalendar.HitArea.Date AndAlso hit.Time.Date = day,
+            Sub(form, calendar)
+                Assert.Equal(day, calendar.CalendarInfo.ActiveDay.Date)
+                Assert.EndsWith(day.ToShortDateString(), form.Controls.Find("dgscheduleappts", True)(0).Text)
+            End Sub)
+    End Sub
 
+    ''' <summary>The month arrow moves the months shown, not the active day, so the window makes the first of them active.</summary>
+    <Fact>
+    Public Sub TheMonthArrowMakesTheFirstOfTheMonthsShownActive()
+        ClickCalendar("61000002", Function(hit) hit.HitArea = MonthCalendar.HitArea.NextMonthButton,
+            Sub(form, calendar)
+                Assert.True(calendar.FirstMonth.FirstDate > Today)
+                Assert.Equal(calendar.FirstMonth.FirstDate, calendar.CalendarInfo.ActiveDay.Date)
+            End Sub)
+    End Sub
+
+    ''' <summary>Opens the household's appointment calendar (member 6100001x of household 6100000x) and presses and releases the left button on the first point that fits.</summary>
+    Private Sub ClickCalendar(household As String, where As Func(Of MonthCalendar.HitTestInfo, Boolean), check As Action(Of Form, Infragistics.Win.UltraWinSchedule.UltraMonthViewMulti))
+        Dim member As String = "610000" & "1" & household.Substring(7)
+        AddHousehold(household)
+        AddMember(member, household, "Maria", Today.AddYears(-27), "P")
         Using form As New WIC.Windows.Calendar.frmAppointmentScheduling
-            form.HouseholdId = "61000001"
-            form.StateWicId = "61000011"
+            form.HouseholdId = household
+            form.StateWicId = member
             form.Show()
             Dim calendar = CType(form.Controls.Find("umvAppointmentCalendar", True)(0), Infragistics.Win.UltraWinSchedule.UltraMonthViewMulti)
             Dim at = (From y In Enumerable.Range(0, calendar.Height) From x In Enumerable.Range(0, calendar.Width)
-                      Let hit = calendar.HitTest(x, y) Where hit.HitArea = MonthCalendar.HitArea.Date AndAlso hit.Time.Date = day Select New Drawing.Point(x, y)).First()
+                      Where where(calendar.HitTest(x, y)) Select New Drawing.Point(x, y)).First()
             For Each name In {"OnMouseDown", "OnMouseUp"}
                 GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(calendar, {New MouseEventArgs(MouseButtons.Left, 1, at.X, at.Y, 0)})
             Next
-
-            Assert.Equal(day, calendar.CalendarInfo.ActiveDay.Date)
-            Assert.EndsWith(day.ToShortDateString(), form.Controls.Find("dgscheduleappts", True)(0).Text)
+            check(form, calendar)
         End Using
     End Sub
 

@@ -910,6 +910,7 @@ Namespace Infragistics.Win.UltraWinSchedule
         Private WithEvents mInfo As UltraCalendarInfo
         Private WithEvents mLook As UltraCalendarLook
         Private mSyncing As Boolean
+        Private mScrolling As Boolean
         Private mFirstShown As DateTime = DateTime.MinValue
 
         Public Event BeforeDisplayMonthPopup As EventHandler(Of BeforeDisplayMonthPopupEventArgs)
@@ -987,6 +988,7 @@ Namespace Infragistics.Win.UltraWinSchedule
                 If d > MaxDate Then d = MaxDate
                 ' The real control moves only the months shown: an active day among them stays active.
                 If mInfo IsNot Nothing AndAlso mInfo.ActiveDay.Date >= d AndAlso mInfo.ActiveDay.Date <= MaxDate AndAlso mInfo.ActiveDay.Date < value.FirstDate.AddMonths(MonthDimensions.Width * MonthDimensions.Height) Then d = mInfo.ActiveDay.Date
+                GetType(MonthCalendar).GetProperty("CurrentMonth", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Me, value.FirstDate)
                 SetDate(d)
             End Set
         End Property
@@ -1037,7 +1039,15 @@ Namespace Infragistics.Win.UltraWinSchedule
         ''' <summary>A click on the months raises Click at the button's release, after the press made the day clicked active, as the real control does (Mono's MonthCalendar raises none).</summary>
         Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
             MyBase.OnMouseUp(e)
+            mScrolling = False
             If e.Button = MouseButtons.Left Then OnClick(e)
+        End Sub
+
+        ''' <summary>A month arrow moves only the months shown, as in the real control: the active day stays (Mono's MonthCalendar moves its selection with the months).</summary>
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            Dim area As MonthCalendar.HitArea = HitTest(e.Location).HitArea
+            mScrolling = area = MonthCalendar.HitArea.PrevMonthButton OrElse area = MonthCalendar.HitArea.NextMonthButton
+            MyBase.OnMouseDown(e)
         End Sub
 
         Protected Overrides Sub OnDateChanged(ByVal e As DateRangeEventArgs)
@@ -1047,7 +1057,7 @@ Namespace Infragistics.Win.UltraWinSchedule
                 mFirstShown = first
                 RaiseEvent AfterMonthScroll(Me, EventArgs.Empty)
             End If
-            If mSyncing OrElse mInfo Is Nothing Then Return
+            If mSyncing OrElse mScrolling OrElse mInfo Is Nothing Then Return
             mSyncing = True
             Try
                 mInfo.ActiveDay = mInfo.GetDay(e.Start, True)
