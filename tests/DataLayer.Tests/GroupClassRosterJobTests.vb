@@ -55,4 +55,28 @@ Public Class GroupClassRosterJobTests
         Assert.Equal(1, told)
         Assert.True(stillOpen)
     End Sub
+
+    ''' <summary>P8 after a month arrow: the day Mono's selection was carried to with the months, clicked, lists its class (issue 61's
+    ''' walk: the list stayed on the day active before the arrow, as the click did not change the selection).</summary>
+    <Fact>
+    Public Sub ADayClickedAfterAMonthArrowListsItsClass()
+        Using roster As New WIC.Windows.Calendar.frmGenerateClassRoster With {.AgencyId = "010"}
+            roster.Show()
+            Dim calendar = CType(roster.Controls.Find("umvMultiCalendar", True)(0), System.Windows.Forms.MonthCalendar)
+            Dim click = Sub(where As Func(Of System.Windows.Forms.MonthCalendar.HitTestInfo, Boolean))
+                            Dim at = (From y In Enumerable.Range(0, calendar.Height) From x In Enumerable.Range(0, calendar.Width)
+                                      Where where(calendar.HitTest(x, y)) Select New Drawing.Point(x, y)).First()
+                            For Each name In {"OnMouseDown", "OnMouseUp"}
+                                GetType(System.Windows.Forms.Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(calendar, {New System.Windows.Forms.MouseEventArgs(System.Windows.Forms.MouseButtons.Left, 1, at.X, at.Y, 0)})
+                            Next
+                        End Sub
+            click(Function(hit) hit.HitArea = System.Windows.Forms.MonthCalendar.HitArea.NextMonthButton)
+            Dim day As Date = calendar.SelectionStart
+            Exec("INSERT INTO CLASSSCHEDULE (CLASSSCHEDULEID, AGENCYID, SERVICESITEID, APPOINTMENTRESOURCEID, CLASSTYPEID, CLASSDATE, CLASSTIME, DURATION, LANGUAGE, SEATAVAILABLE, SEATSFILLED, RESOURCECOLUMN) VALUES (6103, '010', '011', 2, 1, '{0:yyyy-MM-dd}', '1400', 60, '3', 8, 0, 1)", day)
+
+            click(Function(hit) hit.HitArea = System.Windows.Forms.MonthCalendar.HitArea.Date AndAlso hit.Time.Date = day)
+
+            Assert.EndsWith(day.ToString("MM/dd/yyyy"), roster.Controls.Find("lblGridTitle", True)(0).Text)
+        End Using
+    End Sub
 End Class

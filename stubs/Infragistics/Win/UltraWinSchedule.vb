@@ -911,6 +911,8 @@ Namespace Infragistics.Win.UltraWinSchedule
         Private WithEvents mLook As UltraCalendarLook
         Private mSyncing As Boolean
         Private mScrolling As Boolean
+        ''' <summary>The active day the months last followed: a month arrow leaves it off the months shown, and a change of the range does not bring it back.</summary>
+        Private mActiveShown As DateTime
         Private mFirstShown As DateTime = DateTime.MinValue
 
         Public Event BeforeDisplayMonthPopup As EventHandler(Of BeforeDisplayMonthPopupEventArgs)
@@ -988,8 +990,13 @@ Namespace Infragistics.Win.UltraWinSchedule
                 If d > MaxDate Then d = MaxDate
                 ' The real control moves only the months shown: an active day among them stays active.
                 If mInfo IsNot Nothing AndAlso mInfo.ActiveDay.Date >= d AndAlso mInfo.ActiveDay.Date <= MaxDate AndAlso mInfo.ActiveDay.Date < value.FirstDate.AddMonths(MonthDimensions.Width * MonthDimensions.Height) Then d = mInfo.ActiveDay.Date
+                ' Mono's CurrentMonth moves the selection with the months: no day is picked by it.
+                Dim syncing As Boolean = mSyncing
+                mSyncing = True
                 GetType(MonthCalendar).GetProperty("CurrentMonth", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Me, value.FirstDate)
+                mSyncing = syncing
                 SetDate(d)
+                If mInfo IsNot Nothing Then mInfo.ActiveDay = mInfo.GetDay(d, True)
             End Set
         End Property
 
@@ -1005,7 +1012,8 @@ Namespace Infragistics.Win.UltraWinSchedule
                 If mInfo.MinDate < MaxDate Then MinDate = mInfo.MinDate
                 If mInfo.MaxSelectedDays > 0 Then MaxSelectionCount = mInfo.MaxSelectedDays
                 Dim d As DateTime = mInfo.ActiveDay.Date
-                If d >= MinDate AndAlso d <= MaxDate AndAlso SelectionStart.Date <> d Then SetDate(d)
+                If d >= MinDate AndAlso d <= MaxDate AndAlso SelectionStart.Date <> d AndAlso d <> mActiveShown Then SetDate(d)
+                mActiveShown = d
             Finally
                 mSyncing = False
             End Try
@@ -1045,9 +1053,11 @@ Namespace Infragistics.Win.UltraWinSchedule
 
         ''' <summary>A month arrow moves only the months shown, as in the real control: the active day stays (Mono's MonthCalendar moves its selection with the months).</summary>
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-            Dim area As MonthCalendar.HitArea = HitTest(e.Location).HitArea
-            mScrolling = area = MonthCalendar.HitArea.PrevMonthButton OrElse area = MonthCalendar.HitArea.NextMonthButton
+            Dim hit As MonthCalendar.HitTestInfo = HitTest(e.Location)
+            mScrolling = hit.HitArea = MonthCalendar.HitArea.PrevMonthButton OrElse hit.HitArea = MonthCalendar.HitArea.NextMonthButton
             MyBase.OnMouseDown(e)
+            ' A day clicked where an arrow left Mono's selection is picked too, though the selection does not change.
+            If hit.HitArea = MonthCalendar.HitArea.Date AndAlso hit.Time.Date = SelectionStart.Date AndAlso mInfo IsNot Nothing AndAlso mInfo.ActiveDay.Date <> hit.Time.Date Then OnDateChanged(New DateRangeEventArgs(hit.Time.Date, hit.Time.Date))
         End Sub
 
         Protected Overrides Sub OnDateChanged(ByVal e As DateRangeEventArgs)
@@ -1061,6 +1071,7 @@ Namespace Infragistics.Win.UltraWinSchedule
             mSyncing = True
             Try
                 mInfo.ActiveDay = mInfo.GetDay(e.Start, True)
+                mActiveShown = e.Start.Date
                 mInfo.SelectedDateRanges.Clear()
                 mInfo.SelectedDateRanges.Add(e.Start, e.End)
             Finally
