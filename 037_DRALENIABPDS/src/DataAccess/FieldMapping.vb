@@ -68,7 +68,6 @@ Namespace DataAccess
             [ReadOnly] = ftDefault
             ftReadOnly = ftDefault
             Read = ftDefault
-            SelectOnly = ftDefault
             FindOnly = ftDefault
             ReferenceOnly = ftDefault
             CriteriaOnly = ftDefault
@@ -228,6 +227,7 @@ Namespace DataAccess
             SystemAssignedCreateDate = ftCreateDateTime
             ftTranslateZeroToNull
             ForeignKey = ftTranslateZeroToNull
+            SelectOnly = ftTranslateZeroToNull
             FK = ftTranslateZeroToNull
             ParentID = ftTranslateZeroToNull
             NullIfZero = ftTranslateZeroToNull

@@ -686,7 +686,10 @@ Namespace Infragistics.Win.UltraWinSchedule
                     mIsNull = True
                     mOutside = Nothing
                     ShowFormat()
+                    ' Emptied here, not by the picker: the box keeps no date, focused or not.
+                    mSettingValue = True
                     If Not wasNull Then OnValueChanged(EventArgs.Empty)
+                    mSettingValue = False
                     Return
                 End If
                 Dim d As DateTime = CDate(v)
