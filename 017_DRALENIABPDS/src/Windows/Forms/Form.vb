@@ -975,9 +975,9 @@ Public Class Form
         If Decimal.TryParse(box.Text, typed) Then box.Value = Math.Max(box.Minimum, Math.Min(box.Maximum, typed))
     End Sub
     ''' <summary>
-    ''' Leaving a grid commits the edit of its current cell and ends the bound row's, as Windows' grid and a window that
-    ''' ends the row's edit at the end of a cell's do (Mono's IsCurrentRowDirty is never set: the row's edit went on, so
-    ''' the violation types' OK found no change and dropped a classification picked).
+    ''' Leaving a grid commits the edit of its current cell and ends the bound row's edit, as the .NET grid does (Mono's
+    ''' IsCurrentRowDirty is never set, so the row stayed in edit and the violation types' OK dropped a classification
+    ''' picked).
     ''' </summary>
     Private Sub GridValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Dim grid As DataGridView = DirectCast(sender, DataGridView)
