@@ -49,6 +49,30 @@ Public Class ManagementConsoleJobTests
     End Sub
 
     <Fact>
+    Public Sub EachShippedUserOpensActiveWithADefaultViewAndStaysActiveWithARoleAdded()
+        ' As Users > Open shows each shipped user (C2); then a role added to aide01's assignment, OK, and a login.
+        Dim member As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        For Each userId As String In {"clinic1", "aide01", "batchuser"}
+            Dim form As WicMgmtConsole.frmUserProfile = CType(Activator.CreateInstance(GetType(WicMgmtConsole.frmUserProfile), True), WicMgmtConsole.frmUserProfile)
+            form.UserId = userId
+            form.Mode = WIC.Windows.Common.FormModeTypeEnum.EditMode
+            form.GetType().GetMethod("frmUserProfile_Load", member).Invoke(form, New Object() {form, EventArgs.Empty})
+            Assert.True(CType(form.GetType().GetProperty("chkActive", member).GetValue(form), CheckBox).Checked, userId)
+            Assert.Contains({"radOnsite", "radLocal", "radStatewide", "radAppointments", "radAgency"}, Function(name) CType(form.GetType().GetProperty(name, member).GetValue(form), RadioButton).Checked)
+        Next
+
+        Dim profile As WIC.Security.UserProfile = Instance.SecurityServicesAgent.GetUserProfile("aide01")
+        profile.UserLocationRoleListItems.Add(New WIC.Security.UserLocationRoleListItem() With {.UserId = "aide01", .LocationId = 2, .RoleId = 1})
+        Instance.SecurityServicesAgent.SaveUserProfile(profile)
+        Assert.True(Instance.SecurityServicesAgent.GetUserProfile("aide01").IsActive)
+        mServices.WorkOnlineAs("aide01", "Clinic123!")
+        Dim user As New WIC.Security.User()
+        Call New Translator().fromXML(ServiceInstance.SecurityServices().GetUser("aide01"), CType(user, BusinessObject))
+        Assert.True(user.HasAllowedToLogin)
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    <Fact>
     Public Sub AChangedPasswordRuleIsSavedAndReadBackAsTheSettingsWindowShowsIt()
         ' As frmSettings loads the settings, changes the minimum length and saves them.
         Dim settings As New WIC.Common.SecuritySettings()
