@@ -10320,17 +10320,21 @@ CREATE TABLE V_STATE_REGISTRATION_LISTING (
     ReasonDescription varchar(50) NULL
 );
 
--- V_TERMINATED_VENDORS (a view in the product; a table here): Mapping/TerminatedVendorMapping.vb
-CREATE TABLE V_TERMINATED_VENDORS (
-    VENDORID varchar(6) NULL,
-    VendorName varchar(50) NULL,
-    PHYSICALADDRESS1 varchar(50) NULL,
-    PHYSICALADDRESS2 varchar(50) NULL,
-    PHYSICALCITY varchar(30) NULL,
-    PHYSICALZIPCODE varchar(9) NULL,
-    TerminationDate datetime NULL,
-    AgencyName varchar(50) NULL
-);
+-- V_TERMINATED_VENDORS (059 Mapping/TerminatedVendorMapping.vb; VendorList's Terminated Vendors report): each vendor whose
+-- status is Terminated (4, dictionary STATUS) with its physical (Phys) address, the date of its latest change to that
+-- status (STATUSHISTORY, which the vendor's save writes on a status change) and its primary agency's name
+-- (VENDORLAASSOCIATION PRIMARYAGENCY 'Y').
+CREATE VIEW V_TERMINATED_VENDORS AS
+SELECT v.VENDORID, v.TRADENAME AS VendorName, pa.Address1 AS PHYSICALADDRESS1, pa.Address2 AS PHYSICALADDRESS2,
+       pa.City AS PHYSICALCITY, pa.ZIPCode AS PHYSICALZIPCODE, sh.DATEOFCHANGE AS TerminationDate, a.NAME AS AgencyName
+FROM VENDOR v
+LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = v.VENDORID AND px.AddressType = 'Phys'
+LEFT JOIN Address pa ON pa.AddressID = px.AddressID
+LEFT JOIN STATUSHISTORY sh ON sh.STATUSHISTORYID = (SELECT h.STATUSHISTORYID FROM STATUSHISTORY h WHERE h.VENDORID = v.VENDORID
+          AND h.STATUS = '4' ORDER BY h.DATEOFCHANGE DESC, h.STATUSHISTORYID DESC LIMIT 1)
+LEFT JOIN VENDORLAASSOCIATION la ON la.VENDORID = v.VENDORID AND la.PRIMARYAGENCY = 'Y'
+LEFT JOIN AGENCY a ON a.AGENCYID = la.AGENCYID
+WHERE v.CURRENTSTATUS = '4';
 
 -- V_TIP_REPORT (a view in the product; a table here): Mapping/TipReportListItemMapping.vb
 CREATE TABLE V_TIP_REPORT (
@@ -10406,14 +10410,13 @@ CREATE TABLE V_TRAINING_ROSTER_FOR_SS (
     ServiceSiteName varchar(50) NULL
 );
 
--- V_UNVOIDED_FOOD_INSTRUMENTS (a view in the product; a table here): Mapping/UnVoidedFoodInstrumentListItemMapping.vb
-CREATE TABLE V_UNVOIDED_FOOD_INSTRUMENTS (
-    STATEWICID varchar(8) NULL,
-    VOIDREASON varchar(1) NULL,
-    VOIDEDDATE datetime NULL,
-    MODIFYUSERID varchar(20) NULL,
-    MODIFYDTTM datetime NULL
-);
+-- V_UNVOIDED_FOOD_INSTRUMENTS (059 Mapping/UnVoidedFoodInstrumentListItemMapping.vb; VendorManager.HasUnvoidedChecks, the
+-- Void button of 064 frmComplianceBuyWizard): each food instrument not voided, by its set's participant.
+CREATE VIEW V_UNVOIDED_FOOD_INSTRUMENTS AS
+SELECT s.STATEWICID, f.VOIDREASON, f.VOIDEDDATE, f.MODIFYUSERID, f.MODIFYDTTM
+FROM FOODINSTRUMENT f
+JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
+WHERE f.VOIDEDDATE IS NULL;
 
 -- V_VENDORLIST (059 Mapping/VendorListItemMapping.vb; VendorList's search, uspVendorSearch): each vendor with its
 -- physical (Phys) and mailing (Mail) address (AddressCrossRef of table VENDOR), its county's name (NAME), the
@@ -10487,13 +10490,11 @@ LEFT JOIN COUNTY co ON co.COUNTYCD = COALESCE(pa.CountyCd, v.HEALTHCOUNTYCD)
 LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'STATUS' AND st.EXTERNALID = v.CURRENTSTATUS
 LEFT JOIN PEERGROUP pg ON pg.PEERGROUP = v.PEERGROUP;
 
--- V_VENDORPROFILE_REDEMPTION_HISTORY (a view in the product; a table here): Mapping/VendorProfileRedemptionListItemMapping.vb
-CREATE TABLE V_VENDORPROFILE_REDEMPTION_HISTORY (
-    VENDORID varchar(6) NULL,
-    MONTHOFREDEMPTION varchar(6) NULL,
-    CREATEDTTM datetime NULL,
-    TOTALAMTREEDEMED decimal(18,2) NULL
-);
+-- V_VENDORPROFILE_REDEMPTION_HISTORY (059 Mapping/VendorProfileRedemptionListItemMapping.vb; VendorFolder's printed
+-- profile): each vendor's benefits redeemed a month (REDEMPTIONHISTORY), the amount as its total.
+CREATE VIEW V_VENDORPROFILE_REDEMPTION_HISTORY AS
+SELECT VENDORID, MONTHOFREDEMPTION, CREATEDTTM, AMOUNTOFFIREDEEMED AS TOTALAMTREEDEMED
+FROM REDEMPTIONHISTORY;
 
 -- V_VENDORS_BY_COUNTY (a view in the product; a table here): Mapping/VendorByCountyListItemMapping.vb
 CREATE TABLE V_VENDORS_BY_COUNTY (
@@ -10554,24 +10555,33 @@ CREATE TABLE V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (
     UNPAIDAMOUNT decimal(18,2) NULL
 );
 
--- V_VENDOR_COMPLAINT (a view in the product; a table here): Mapping/VendorComplaintReportListItemMapping.vb
-CREATE TABLE V_VENDOR_COMPLAINT (
-    VendorId varchar(6) NULL,
-    VendorName varchar(50) NULL,
-    WicContactTitle varchar(20) NULL,
-    WicContactFirstName varchar(20) NULL,
-    WicContactLastName varchar(25) NULL,
-    WicContactSalutation varchar(20) NULL,
-    StaffName varchar(10) NULL,
-    ComplaintId int NULL,
-    ComplaintTypeId int NULL,
-    ComplaintTypeDescription varchar(60) NULL,
-    ReceivedDate datetime NULL,
-    ResolvedDate datetime NULL,
-    ComplaintResolved varchar(1) NULL,
-    FollowupAction varchar(135) NULL,
-    FollowupDate datetime NULL
-);
+-- V_VENDOR_COMPLAINT (059 Mapping/VendorComplaintReportListItemMapping.vb; VendorList's Vendor Complaints report): each
+-- complaint (COMPLAINT, saved under its event by 064 frmComplaint) with its type, its vendor, the vendor's WIC contact
+-- (ContactCrossRef of table VENDOR, type WicContact; its title and salutation by dictionaries VndTitle, Salutation), its
+-- follow-up staff member's name, its Complaint Resolved date (RESOLVEDCOMPLAINT) and each follow-up of its event
+-- (FOLLOWUPACTIVITY by EVENTRELATIONSHIP, named by its description or its type, dictionary EVENTTYPE) as its follow-up
+-- action and date.
+CREATE VIEW V_VENDOR_COMPLAINT AS
+SELECT c.VENDORID AS VendorId, v.TRADENAME AS VendorName, COALESCE(tt.DESCRIPTION, wx.Title) AS WicContactTitle, wc.FirstName AS WicContactFirstName,
+       wc.LastName AS WicContactLastName, COALESCE(sd.DESCRIPTION, wc.Salutation) AS WicContactSalutation,
+       COALESCE(up.FIRSTNAME || ' ' || up.LASTNAME, c.FOLLOWUPUSERID) AS StaffName,
+       c.COMPLAINTID AS ComplaintId, c.COMPLAINTTYPEID AS ComplaintTypeId, ct.DESCRIPTION AS ComplaintTypeDescription,
+       c.RECEIVEDDATE AS ReceivedDate, rc.RESOLVEDDATE AS ResolvedDate,
+       CASE WHEN rc.RESOLVEDCOMPLAINTID IS NULL THEN 'N' ELSE 'Y' END AS ComplaintResolved,
+       COALESCE(fa.DESCRIPTION, ft.DESCRIPTION) AS FollowupAction, fa.STARTDATE AS FollowupDate
+FROM COMPLAINT c
+LEFT JOIN VENDOR v ON v.VENDORID = c.VENDORID
+LEFT JOIN COMPLAINTTYPE ct ON ct.COMPLAINTTYPEID = c.COMPLAINTTYPEID
+LEFT JOIN USERPROFILE up ON up.USERID = c.FOLLOWUPUSERID
+LEFT JOIN ContactCrossRef wx ON wx.ContactCrossRefID = (SELECT MIN(x.ContactCrossRefID) FROM ContactCrossRef x
+          WHERE UPPER(x.TableName) = 'VENDOR' AND x.TableKey = c.VENDORID AND UPPER(x.ContactType) = 'WICCONTACT' AND x.Active = 'Y')
+LEFT JOIN Contact wc ON wc.ContactID = wx.ContactID
+LEFT JOIN REFERENCEDICTIONARY tt ON tt.CATEGORY = 'VndTitle' AND tt.EXTERNALID = wx.Title
+LEFT JOIN REFERENCEDICTIONARY sd ON sd.CATEGORY = 'Salutation' AND sd.EXTERNALID = wc.Salutation
+LEFT JOIN RESOLVEDCOMPLAINT rc ON rc.RESOLVEDCOMPLAINTID = (SELECT MAX(er.FOLLOWUPACTIVITYID) FROM EVENTRELATIONSHIP er
+          JOIN RESOLVEDCOMPLAINT r ON r.RESOLVEDCOMPLAINTID = er.FOLLOWUPACTIVITYID WHERE er.EVENTID = c.COMPLAINTID)
+LEFT JOIN FOLLOWUPACTIVITY fa ON fa.FOLLOWUPACTIVITYID IN (SELECT er.FOLLOWUPACTIVITYID FROM EVENTRELATIONSHIP er WHERE er.EVENTID = c.COMPLAINTID)
+LEFT JOIN REFERENCEDICTIONARY ft ON ft.CATEGORY = 'EVENTTYPE' AND ft.EXTERNALID = fa.TYPE;
 
 -- V_VENDOR_FOODPRICES: the prices of the vendors' price lists (VENDORPRICE, VENDORPRICELIST), one row an item of a list, with
 -- the item's description, category and active flag, and the food basket of the vendor's peer group (its average and

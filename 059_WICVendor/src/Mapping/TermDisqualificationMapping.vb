@@ -19,7 +19,7 @@ Namespace Mapping
 
             With mappings
                 .TableName = "TERMDISQUALIFICATION"
-                .Add(New FieldMapping("TermDisqualificationId", "TERMDISQUALIFICATIONID", True, "Int32", db.Integer, 0, FieldMapping.FieldTypeEnum.AutoNumber))
+                .Add(New FieldMapping("TermDisqualificationId", "TERMDISQUALIFICATIONID", True, "Int32", db.Integer, 0, FieldMapping.FieldTypeEnum.Primary))
                 .Add(New FieldMapping("VendorId", "VENDORID", False, "String", db.String, 6))
                 .Add(New FieldMapping("TerminationDate", "TERMINATIONDATE", False, "Date", db.Date, 0))
                 .Add(New FieldMapping("BankTermDate", "BANKTERMDATE", False, "Date", db.Date, 0))
