@@ -512,7 +512,7 @@ Partial Class frmHiRisk_Analysis
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnCancel
-        Me.ClientSize = New System.Drawing.Size(971, 609)
+        Me.ClientSize = New System.Drawing.Size(971, 643)
         Me.Controls.Add(Me.grpSource)
         Me.Controls.Add(Me.lblRiskCalculations)
         Me.Controls.Add(Me.GroupBox2)
