@@ -122,6 +122,8 @@ Public Class frmGenerateDocuments
                     .grpDateRange.Dock = DockStyle.None
                     .grpDateRange.Location = New System.Drawing.Point(8, 112)
                     .pnlStatusInformation.Location = New System.Drawing.Point(8, 156)
+                    ' The OK/Cancel panel docks below the report destination the notices place at (1, 401).
+                    .ClientSize = New System.Drawing.Size(.ClientSize.Width, 545)
                 End With
                 With .CtlNoticeType
                     .Visible = True
