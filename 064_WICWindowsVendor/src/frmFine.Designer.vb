@@ -85,7 +85,7 @@ Partial Class frmFine
         '
         Me.lblDateOfFine.Location = New System.Drawing.Point(34, 381)
         Me.lblDateOfFine.Name = "lblDateOfFine"
-        Me.lblDateOfFine.Size = New System.Drawing.Size(95, 13)
+        Me.lblDateOfFine.Size = New System.Drawing.Size(95, 14)
         Me.lblDateOfFine.TabIndex = 9
         Me.lblDateOfFine.Text = "Date of Fine"
         Me.lblDateOfFine.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -94,7 +94,7 @@ Partial Class frmFine
         '
         Me.lblStaffMember.Location = New System.Drawing.Point(31, 439)
         Me.lblStaffMember.Name = "lblStaffMember"
-        Me.lblStaffMember.Size = New System.Drawing.Size(98, 13)
+        Me.lblStaffMember.Size = New System.Drawing.Size(98, 14)
         Me.lblStaffMember.TabIndex = 10
         Me.lblStaffMember.Text = "Staff Member"
         Me.lblStaffMember.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -103,7 +103,7 @@ Partial Class frmFine
         '
         Me.lblTotalFineAssessed.Location = New System.Drawing.Point(14, 410)
         Me.lblTotalFineAssessed.Name = "lblTotalFineAssessed"
-        Me.lblTotalFineAssessed.Size = New System.Drawing.Size(115, 13)
+        Me.lblTotalFineAssessed.Size = New System.Drawing.Size(115, 14)
         Me.lblTotalFineAssessed.TabIndex = 11
         Me.lblTotalFineAssessed.Text = "Total Fine Assessed"
         Me.lblTotalFineAssessed.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -1,0 +1,44 @@
+Imports System.Windows.Forms
+
+''' <summary>Issue 66: buttons and labels a user could not see.</summary>
+Public Class UnseenControlsTests
+
+    ''' <summary>VF2 compliance investigation > Run Analysis, V9 (064 frmHiRisk_Analysis): OK and Cancel lie within the window
+    ''' (at y 611 they lay below a client area 609 high, so the analysis never went back to the investigation).</summary>
+    <Fact>
+    Public Sub TheAnalysisOkAndCancelLieWithinTheWindow()
+        Using analysis As New WIC.Windows.Vendor.frmHiRisk_Analysis()
+            For Each name In {"btnOK", "btnCancel"}
+                Assert.True(analysis.Controls.Find(name, False).Single().Bottom <= analysis.ClientSize.Height, name)
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>P7 Documents > Queued Ineligibility / Non-participation Reminder Notices (062 frmGenerateDocuments): the
+    ''' report destination these notices place at (1, 401) leaves the OK/Cancel panel below it uncovered.</summary>
+    <Fact>
+    Public Sub TheNoticesReportDestinationLeavesOkAndCancelUncovered()
+        Using documents As New WIC.Windows.Participant.frmGenerateDocuments(), dialog As New WIC.Windows.Common.frmReportDialogWithStatusInformation()
+            GetType(WIC.Windows.Participant.frmGenerateDocuments).GetMethod("SettingReportDialogWithStatusInformation", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(documents, {dialog})
+            dialog.CtlReportDestination.Dock = DockStyle.None
+            dialog.CtlReportDestination.Location = New Drawing.Point(1, 401)
+            dialog.PerformLayout()
+
+            Assert.True(dialog.CtlReportDestination.Bottom <= dialog.pnlOKCancel.Top)
+            Assert.True(dialog.pnlOKCancel.Bottom <= dialog.ClientSize.Height)
+        End Using
+    End Sub
+
+    ''' <summary>VF2 monitoring visit > Add Activity > Fine (064 frmFine): its three captions are each taller than a line of
+    ''' their font (Mono draws no line taller than its label; at 13 pixels none showed).</summary>
+    <Fact>
+    Public Sub TheFineCaptionsHoldALineOfTheirText()
+        Using fine As New WIC.Windows.Vendor.frmFine(Nothing, Nothing)
+            For Each name In {"lblDateOfFine", "lblTotalFineAssessed", "lblStaffMember"}
+                Dim caption = fine.Controls.Find(name, True).Single()
+                Assert.True(caption.Height > caption.Font.Height, name)
+            Next
+        End Using
+    End Sub
+
+End Class
