@@ -4848,33 +4848,6 @@ FROM FOODITEM f
 JOIN BASEFOODCATEGORY b ON b.BASEFOODCATEGORYID = f.BASEFOODCATEGORYID
 JOIN BaseFoodCategoryLimits l ON l.BASEFOODCATEGORYID = f.BASEFOODCATEGORYID;
 
--- V_FOODINSTRUMENTEBT_DISPOSITION (a view in the product; a table here): Mapping/FIDispositionEBTListItemMapping.vb
-CREATE TABLE V_FOODINSTRUMENTEBT_DISPOSITION (
-    CheckNumber varchar(8) NULL,
-    FoodInstrumentType varchar(10) NULL,
-    ServiceSiteId varchar(3) NULL,
-    AgencyId varchar(3) NULL,
-    CheckStatus int NULL,
-    IssuedDate datetime NULL,
-    ParticipationDate varchar(6) NULL,
-    ExpirationDate datetime NULL,
-    FirstUseDate datetime NULL,
-    LastUseDate datetime NULL,
-    PaidDate datetime NULL,
-    PaidAmount decimal(18,2) NULL,
-    VoidDate datetime NULL,
-    VoidReason varchar(1) NULL,
-    ReportedStolenDate datetime NULL,
-    StateWicId varchar(8) NULL,
-    HouseholdId varchar(8) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    WicStatus varchar(1) NULL,
-    EBTCARDPANNBR varchar(20) NULL,
-    EBACCOUNTID int NULL
-);
-
 -- V_FoodInstrumentItemIssuances (a view in the product; a table here): Mapping/FoodInstrumentItemIssuanceMapping.vb
 CREATE TABLE V_FoodInstrumentItemIssuances (
     FOODINSTRUMENTID int NOT NULL,
@@ -4938,13 +4911,16 @@ CREATE TABLE V_FOODINSTRUMENT_FISCAL_REDEMPTIONS (
     LastDateToUse datetime NULL
 );
 
--- V_FOODINSTRUMENT_REJECTION_INFO (a view in the product; a table here): Mapping/FIRejectionItemMapping.vb
-CREATE TABLE V_FOODINSTRUMENT_REJECTION_INFO (
-    SerialNo varchar(8) NULL,
-    RejectionCode varchar(255) NULL,
-    RejectionDate datetime NULL,
-    RejectionDescription varchar(135) NULL
-);
+-- V_FOODINSTRUMENT_REJECTION_INFO: Mapping/FIRejectionItemMapping.vb (FoodInstrumentsManager.GetFoodInstrumentRejectionInfo,
+-- the disposition detail's Reject Info by serial number). In the product a view: each rejection of a food instrument
+-- (FOODINSTRUMENTREJECTION, as the bank's paid file saves it: its reject date and code) with the instrument's serial
+-- number and the reason's text (dictionary REJECTREASON).
+CREATE VIEW V_FOODINSTRUMENT_REJECTION_INFO AS
+SELECT f.SERIALNO AS SerialNo, r.REJECTIONCODE AS RejectionCode, r.REJECTIONDATE AS RejectionDate,
+       d.DESCRIPTION AS RejectionDescription
+FROM FOODINSTRUMENTREJECTION r
+JOIN FOODINSTRUMENT f ON f.FOODINSTRUMENTID = r.FOODINSTRUMENTID
+LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'REJECTREASON' AND d.EXTERNALID = r.REJECTIONCODE;
 
 -- V_FOOD_INSTRUMENT_ITEMS: Mapping/FIDetailListItemMapping.vb; one row per item of a food instrument, with the
 -- instrument's serial number and the food item's description (the ids as decimals, as the mapping reads them).
@@ -5314,42 +5290,22 @@ CREATE TABLE PRODUCT (
     PRIMARY KEY (PRODUCTID)
 );
 
--- V_BF_INVENTORY_DETAIL_REPORTLISTITEMS (a view in the product; a table here): WIC/Inventory/Mapping/BFInventoryConsignedReportListItemMapping.vb
-CREATE TABLE V_BF_INVENTORY_DETAIL_REPORTLISTITEMS (
-    ManufacturerName varchar(30) NULL,
-    Brand varchar(30) NULL,
-    BrandType varchar(30) NULL,
-    SubClassUseCode varchar(1) NULL,
-    SubClassUseType varchar(1) NULL,
-    SubClassUseDescription varchar(135) NULL,
-    SubClassTypeDescription varchar(135) NULL,
-    ProductId int NULL,
-    ConsignedDate datetime NULL,
-    ConsignedUnits int NULL,
-    UnitsOnHand int NULL,
-    AgencyId varchar(255) NULL,
-    AgencyName varchar(255) NULL,
-    ServiceSiteId varchar(255) NULL,
-    ServiceSiteName varchar(255) NULL
-);
+-- V_MANUFACTURERBRAND: WIC/Inventory/Mapping/ManufacturerBrandListItemMapping.vb (InventoryManager.GetBrands: Manage
+-- Inventory's Manufacturer Brand list and the product window's brand combo). In the product a view: each brand
+-- (MANUFACTURERBRAND) with its manufacturer's name (MANUFACTURER).
+CREATE VIEW V_MANUFACTURERBRAND AS
+SELECT b.MANUFACTURERBRANDID, b.DESCRIPTION, m.NAME, b.MANUFACTURERID
+FROM MANUFACTURERBRAND b
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = b.MANUFACTURERID;
 
--- V_MANUFACTURERBRAND (a view in the product; a table here): WIC/Inventory/Mapping/ManufacturerBrandListItemMapping.vb
-CREATE TABLE V_MANUFACTURERBRAND (
-    MANUFACTURERBRANDID int NOT NULL,
-    DESCRIPTION varchar(30) NULL,
-    NAME varchar(30) NULL,
-    MANUFACTURERID int NULL,
-    PRIMARY KEY (MANUFACTURERBRANDID)
-);
-
--- V_MANUFACTURERBRANDTYPE (a view in the product; a table here): WIC/Inventory/Mapping/ManufacturerBrandTypeListItemMapping.vb
-CREATE TABLE V_MANUFACTURERBRANDTYPE (
-    MANUFACTURERBRANDTYPEID int NOT NULL,
-    NAME varchar(30) NULL,
-    TypeDescription varchar(30) NULL,
-    BrandName varchar(30) NULL,
-    PRIMARY KEY (MANUFACTURERBRANDTYPEID)
-);
+-- V_MANUFACTURERBRANDTYPE: WIC/Inventory/Mapping/ManufacturerBrandTypeListItemMapping.vb (InventoryManager.GetBrandTypes:
+-- Manage Inventory's Brand Type list and the product window's brand type combo). In the product a view: each brand type
+-- (MANUFACTURERBRANDTYPE) with its brand's description (MANUFACTURERBRAND) and the brand's manufacturer's name.
+CREATE VIEW V_MANUFACTURERBRANDTYPE AS
+SELECT t.MANUFACTURERBRANDTYPEID, m.NAME, t.DESCRIPTION AS TypeDescription, b.DESCRIPTION AS BrandName
+FROM MANUFACTURERBRANDTYPE t
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = t.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = b.MANUFACTURERID;
 
 -- ======== 055_WICParticipant
 
@@ -5730,6 +5686,29 @@ CREATE TABLE EBTCARDACCT (
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (EBTCARDPANNBR, EBACCOUNTID)
 );
+
+-- V_FOODINSTRUMENTEBT_DISPOSITION: Mapping/FIDispositionEBTListItemMapping.vb (FoodInstrumentsManager.GetFoodInstrumentEBTDisposition,
+-- the EBT Food Instrument Disposition look-up by card number, member or household). In the product a view: each food
+-- instrument as in V_FOODINSTRUMENT_DISPOSITION, with its set's agency and the card of the member's household: its
+-- EBT account (EBACCOUNT) and the account's active card (EBTCARDACCT, status A; the household EBT account window
+-- terminates the card it replaces).
+CREATE VIEW V_FOODINSTRUMENTEBT_DISPOSITION AS
+SELECT f.SERIALNO AS CheckNumber, f.FOODINSTRUMENTTYPE AS FoodInstrumentType, s.SERVICESITEID AS ServiceSiteId,
+       s.AGENCYID AS AgencyId,
+       CASE WHEN f.VOIDEDDATE IS NOT NULL THEN 1 WHEN f.REPORTEDSTOLENDATE IS NOT NULL THEN 3
+            WHEN f.REPORTEDLOSTDATE IS NOT NULL THEN 6 WHEN f.PAIDDATE IS NOT NULL THEN 0
+            WHEN f.EXPIRATIONDATE < date('now', 'localtime') THEN 2 ELSE 4 END AS CheckStatus,
+       s.ISSUEDDATE AS IssuedDate, s.PARTICIPATIONDATE AS ParticipationDate, f.EXPIRATIONDATE AS ExpirationDate,
+       s.FIRSTUSEDATE AS FirstUseDate, s.LASTUSEDATE AS LastUseDate, f.PAIDDATE AS PaidDate, f.PAIDAMT AS PaidAmount,
+       f.VOIDEDDATE AS VoidDate, f.VOIDREASON AS VoidReason, f.REPORTEDSTOLENDATE AS ReportedStolenDate,
+       s.STATEWICID AS StateWicId, m.HOUSEHOLDID AS HouseholdId, m.FIRSTNAME AS FirstName, m.LASTNAME AS LastName,
+       m.MIDDLEINITIAL AS MiddleInitial, s.WICSTATUS AS WicStatus, c.EBTCARDPANNBR AS EBTCARDPANNBR,
+       a.EBACCOUNTID AS EBACCOUNTID
+FROM FOODINSTRUMENT f
+JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
+LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID
+LEFT JOIN EBACCOUNT a ON a.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN EBTCARDACCT c ON c.EBACCOUNTID = a.EBACCOUNTID AND c.STATUS = 'A';
 
 -- EBTCARDACCTHISTORY: Mapping/EBTCardAcctHistoryMapping.vb
 CREATE TABLE EBTCARDACCTHISTORY (
@@ -7866,6 +7845,33 @@ CREATE TABLE LOCATION (
     MODIFYDTTM datetime NULL,
     PRIMARY KEY (LocationID)
 );
+
+-- V_BF_INVENTORY_DETAIL_REPORTLISTITEMS: WIC/Inventory/Mapping/BFInventoryConsignedReportListItemMapping.vb
+-- (InventoryManager.GetBFInventoryConsignedReportListItems: the Breastfeeding Inventory Reports' consigned items, by
+-- clinic, product and consigned date). In the product a view: each consignment of a product's stock to an inventory
+-- location (INVENTORYCONSIGNEDTRANS: its date and units), with the units the location holds (INVENTORYCONSIGNED), the
+-- product's manufacturer, brand and brand type and its sub class use and type with their dictionary descriptions (as
+-- V_INVENTORY_DETAIL), and the location's agency and clinic (INVENTORYLOCATION > LOCATION > AGENCY, SERVICESITE).
+CREATE VIEW V_BF_INVENTORY_DETAIL_REPORTLISTITEMS AS
+SELECT m.NAME AS ManufacturerName, b.DESCRIPTION AS Brand, t.DESCRIPTION AS BrandType,
+       p.SUBCLASSUSE AS SubClassUseCode, p.SUBCLASSTYPE AS SubClassUseType,
+       COALESCE(su.DESCRIPTION, p.SUBCLASSUSE) AS SubClassUseDescription, COALESCE(st.DESCRIPTION, p.SUBCLASSTYPE) AS SubClassTypeDescription,
+       p.PRODUCTID AS ProductId, ct.CONSIGNEDDTTM AS ConsignedDate, ct.QUANTITY AS ConsignedUnits,
+       COALESCE(c.QUANTITY, 0) AS UnitsOnHand, l.AgencyID AS AgencyId, ag.NAME AS AgencyName,
+       l.ServiceSiteID AS ServiceSiteId, ss.SERVICESITENAME AS ServiceSiteName
+FROM INVENTORYCONSIGNEDTRANS ct
+JOIN INVENTORY inv ON inv.INVENTORYID = ct.INVENTORYID
+JOIN PRODUCT p ON p.PRODUCTID = inv.PRODUCTID
+LEFT JOIN INVENTORYCONSIGNED c ON c.INVENTORYID = ct.INVENTORYID AND c.INVENTORYLOCATIONID = ct.INVENTORYLOCATIONID
+JOIN INVENTORYLOCATION il ON il.INVENTORYLOCATIONID = ct.INVENTORYLOCATIONID
+JOIN LOCATION l ON l.LocationID = il.LOCATIONID
+LEFT JOIN AGENCY ag ON ag.AGENCYID = l.AgencyID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = l.AgencyID AND ss.SERVICESITEID = l.ServiceSiteID
+LEFT JOIN MANUFACTURER m ON m.MANUFACTURERID = p.MANUFACTURERID
+LEFT JOIN MANUFACTURERBRAND b ON b.MANUFACTURERBRANDID = p.MANUFACTURERBRANDID
+LEFT JOIN MANUFACTURERBRANDTYPE t ON t.MANUFACTURERBRANDTYPEID = p.MANUFACTURERBRANDTYPEID
+LEFT JOIN REFERENCEDICTIONARY su ON su.CATEGORY = 'INVPDCTSUBCLASSUSE' AND su.EXTERNALID = p.SUBCLASSUSE
+LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'INVPDCTSUBCLASSTYPE' AND st.EXTERNALID = p.SUBCLASSTYPE;
 
 -- MacAddress: WIC/Security/Mapping/MacAddressMapping.vb
 CREATE TABLE MacAddress (
