@@ -27,11 +27,14 @@ Public Class V65cViewJobTests
         Assert.Equal({"30000651:010:4:Ida:7", "30000652:010:4:Ida:7"}, found.Select(Function(f) f.CheckNumber & ":" & f.AgencyId & ":" & f.CheckStatus & ":" & f.FirstName & ":" & f.LastPAN).OrderBy(Function(s) s))
     End Sub
 
-    ''' <summary>Reject Info (009 frmFoodInstrumentRejection): the rejections the bank's paid file saved, with the reason's text.</summary>
+    ''' <summary>P11 disposition > Detail > Reject Info (009 frmFoodInstrumentRejection): the rejections the bank's paid file saved, with the reason's text.</summary>
     <Fact>
     Public Sub RejectInfoGivesEachRejectionWithItsReason()
-        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, SERIALNO) VALUES (661, '30000661')")
+        Exec("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID) VALUES (66, '20000066')")
+        Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, PEERGROUP) VALUES (661, 66, '30000661', 1)")
         Exec("INSERT INTO FOODINSTRUMENTREJECTION (FOODINSTRUMENTID, REJECTIONDATE, REJECTIONCODE) VALUES (661, '2026-12-01', '1'), (661, '2026-12-08', '2')")
+        ' The disposition the detail is opened from: the paid file gave the instrument its vendor's peer group.
+        Assert.Equal(1D, New FoodInstrumentsManager().GetFoodInstrumentDisposition(FIDispositionSearchByTypeEnum.CheckNumber, "30000661", "", Nothing, 0).Cast(Of FIDispositionListItem)().Single().PeerGroup)
         Dim found = New FoodInstrumentsManager().GetFoodInstrumentRejectionInfo("30000661").Cast(Of FIRejectionItem)()
         Assert.Equal({"1:Missing signature", "2:Past last day to use"}, found.Select(Function(r) r.RejectionReasonCode & ":" & r.RejectionReasonDesc).OrderBy(Function(s) s))
     End Sub
