@@ -100,7 +100,7 @@ Partial Class frmEBTFoodInstrumentDisposition
         Me.AcceptButton = Me.btnSearch
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 15)
         Me.CancelButton = Me.btnClose
-        Me.ClientSize = New System.Drawing.Size(506, 399)
+        Me.ClientSize = New System.Drawing.Size(610, 461)
         Me.Controls.Add(Me.btnSearch)
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.btnViewDetail)

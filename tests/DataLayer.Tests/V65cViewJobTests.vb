@@ -22,8 +22,8 @@ Public Class V65cViewJobTests
         Exec("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, EXPIRATIONDATE) VALUES (651, 65, '30000651', '{0:yyyy-MM-dd}'), (652, 65, '30000652', '{0:yyyy-MM-dd}')", Today.AddDays(30))
         ' frmHHEBTAccount: the account, a card replaced (terminated) and the card now active.
         Exec("INSERT INTO EBACCOUNT (EBACCOUNTID, HOUSEHOLDID, BENEFITPERIODSTARTDAY) VALUES (7, '10000065', 1)")
-        Exec("INSERT INTO EBTCARDACCT (EBTCARDPANNBR, EBACCOUNTID, STATUS) VALUES ('00006001234567890', 7, 'T'), ('00006001234567891', 7, 'A')")
-        Dim found = New FoodInstrumentsManager().GetFoodInstrumentEBTDisposition(FIDispositionSearchByTypeEnum.PAN, "00006001234567891", "", Nothing).Cast(Of FIDispositionListItem)()
+        Exec("INSERT INTO EBTCARDACCT (EBTCARDPANNBR, EBACCOUNTID, STATUS) VALUES ('00006001234567890120', 7, 'T'), ('00006001234567890138', 7, 'A')")
+        Dim found = New FoodInstrumentsManager().GetFoodInstrumentEBTDisposition(FIDispositionSearchByTypeEnum.PAN, "00006001234567890138", "", Nothing).Cast(Of FIDispositionListItem)()
         Assert.Equal({"30000651:010:4:Ida:7", "30000652:010:4:Ida:7"}, found.Select(Function(f) f.CheckNumber & ":" & f.AgencyId & ":" & f.CheckStatus & ":" & f.FirstName & ":" & f.LastPAN).OrderBy(Function(s) s))
     End Sub
 
