@@ -222,10 +222,10 @@ Public Class frmHHEBTAccount
         Try
             Dim strTmp As String = mEBTCardAccount.EBTCardPanNbr
             strTmp = InputBox("Enter the PAN number to be assigned", strTmp).Trim()
-            ' PAN numbers are stored as 20 characters with leading zeros, so "12345" becomes
-            ' "00000000000000012345". An empty entry, including a cancelled InputBox, is left empty
+            ' PAN numbers are stored as 17 characters with leading zeros, so "12345" becomes
+            ' "00000000000012345". An empty entry, including a cancelled InputBox, is left empty
             ' and nothing is saved.
-            If strTmp.Length > 0 Then strTmp = strTmp.PadLeft(20, "0"c)
+            If strTmp.Length > 0 Then strTmp = strTmp.PadLeft(17, "0"c)
             ' The current card is replaced only when the padded entry differs from it. The old
             ' record is saved as terminated ("T") before the new active ("A") record is created. A
             ' record that was never saved (IsNew) is simply discarded.
