@@ -19,10 +19,6 @@ INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (1, '000', '00
 INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (2, '011', '010');
 INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (3, '012', '010');
 
-INSERT INTO V_ALLLOCATIONS (LocationID, ServiceSiteID, AgencyID, AgencyName, ClinicName, LocationName, LocationIsClinic) VALUES (1, '000', '000', 'State Office', 'State Office', 'State Office', 'N');
-INSERT INTO V_ALLLOCATIONS (LocationID, ServiceSiteID, AgencyID, AgencyName, ClinicName, LocationName, LocationIsClinic) VALUES (2, '011', '010', 'Central Agency', 'Central Clinic', 'Central Agency - Central Clinic', 'Y');
-INSERT INTO V_ALLLOCATIONS (LocationID, ServiceSiteID, AgencyID, AgencyName, ClinicName, LocationName, LocationIsClinic) VALUES (3, '012', '010', 'Central Agency', 'North Clinic', 'Central Agency - North Clinic', 'Y');
-
 -- The clinics' local (MIMETO) server settings: each service site a MIMETO clinic, downloadable (a staffing assignment
 -- is made at a downloadable clinic's location), in the standard configuration group (047's default group 1: what a
 -- local server takes along).
@@ -756,7 +752,7 @@ INSERT INTO PRIORITYPERWICSTATUS (WICSTATUS, PRIORITY) VALUES ('I', '4');
 INSERT INTO PRIORITYPERWICSTATUS (WICSTATUS, PRIORITY) VALUES ('C', '3');
 INSERT INTO PRIORITYPERWICSTATUS (WICSTATUS, PRIORITY) VALUES ('C', '5');
 
--- COUNTY, LEGALMUNICIPALITY, LOCALMUNICIPALITY, V_COUNTYCITYBYZIP: the county and city of the clinic's ZIP codes (the address drop-downs);
+-- COUNTY, LEGALMUNICIPALITY, LOCALMUNICIPALITY, COUNTYCITYBYZIP: the county and city of the clinic's ZIP codes (the address drop-downs);
 -- the audit dates of a county, a municipality and a city by ZIP are read into their Date properties; a county carries its
 -- audit users too (053 LocalReferenceData.SetProperties sets every mapped column of a County).
 INSERT INTO COUNTY (COUNTYCD, NAME, FIPSCODE, STATECD, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM) VALUES ('001', 'Capital County', '001', 'ZZ', 'SYSTEM', '2024-01-01', 'SYSTEM', '2024-01-01');
@@ -767,9 +763,9 @@ INSERT INTO LOCALMUNICIPALITY (LOCALMUNICIPALITYID, LEGALMUNICIPALITYID, COUNTYC
 INSERT INTO LOCALMUNICIPALITY (LOCALMUNICIPALITYID, LEGALMUNICIPALITYID, COUNTYCD, NAME, CREATEDTTM, MODIFYDTTM) VALUES ('0002', '0002', '002', 'Rivertown', '2024-01-01', '2024-01-01');
 -- The altitudes a legal municipality lies at (066 frmUpdateLegalMunicipality requires one; the anemia cutoffs are by it).
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('ALTITUDE', '1', 'Below 3,000 ft', 1, 'Y', 'Y', 'N'), ('ALTITUDE', '2', '3,000 to 3,999 ft', 2, 'Y', 'Y', 'N'), ('ALTITUDE', '3', '4,000 to 4,999 ft', 3, 'Y', 'Y', 'N'), ('ALTITUDE', '4', '5,000 ft and above', 4, 'Y', 'Y', 'N');
-INSERT INTO V_COUNTYCITYBYZIP (COUNTYCITYZIPID, COUNTYCD, COUNTYNAME, LOCALMUNICIPALITYID, CITYNAME, ZIPCODE, STATECD, CITYNAMECOUNTYNAME, COUNTYNAMECITYNAME, CREATEDTTM, MODIFYDTTM) VALUES (1, '001', 'Capital County', '0001', 'Capital City', '99001', 'ZZ', 'Capital City - Capital County', 'Capital County - Capital City', '2024-01-01', '2024-01-01');
-INSERT INTO V_COUNTYCITYBYZIP (COUNTYCITYZIPID, COUNTYCD, COUNTYNAME, LOCALMUNICIPALITYID, CITYNAME, ZIPCODE, STATECD, CITYNAMECOUNTYNAME, COUNTYNAMECITYNAME, CREATEDTTM, MODIFYDTTM) VALUES (2, '001', 'Capital County', '0001', 'Capital City', '99002', 'ZZ', 'Capital City - Capital County', 'Capital County - Capital City', '2024-01-01', '2024-01-01');
-INSERT INTO V_COUNTYCITYBYZIP (COUNTYCITYZIPID, COUNTYCD, COUNTYNAME, LOCALMUNICIPALITYID, CITYNAME, ZIPCODE, STATECD, CITYNAMECOUNTYNAME, COUNTYNAMECITYNAME, CREATEDTTM, MODIFYDTTM) VALUES (3, '002', 'River County', '0002', 'Rivertown', '99010', 'ZZ', 'Rivertown - River County', 'River County - Rivertown', '2024-01-01', '2024-01-01');
+INSERT INTO COUNTYCITYBYZIP (COUNTYCITYZIPID, COUNTYCD, LOCALMUNICIPALITYID, ZIPCODE, STATECD, CREATEDTTM, MODIFYDTTM) VALUES (1, '001', '0001', '99001', 'ZZ', '2024-01-01', '2024-01-01'), (2, '001', '0001', '99002', 'ZZ', '2024-01-01', '2024-01-01'), (3, '002', '0002', '99010', 'ZZ', '2024-01-01', '2024-01-01');
+-- A ZIP code added in U3 takes the next id.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('CountyCityByZip', 3);
 -- P9 County Caseload (030 frmCountyCaseloads, 044 GetCountyEstimates / GetMunicipalityEstimates): the estimates of fiscal year
 -- 2027 the window lists and saves, one a county and one a legal municipality, none typed yet.
 INSERT INTO COUNTYESTIMATED (FISCALYEARID, COUNTYCD) VALUES ('2027', '001'), ('2027', '002');
@@ -1087,10 +1083,16 @@ INSERT INTO FOODDISTRIBUTIONITEM (DISTRIBUTIONITEMID, DESCRIPTION, ACTIVE, BASEF
 INSERT INTO ITEMPURCHASESIZE (ITEMPURCHASESIZEID, FOODITEMID, DISTRIBUTIONITEMID, QUANTITY, LINKAGETYPE, LINKEDDISTRIBUTIONITEMID, CONVERSIONFACTOR, CREATEUSERID, CREATEDTTM) VALUES (4, 104, 206, 1, '', 0, 1, 'setup', '2024-01-01');
 -- The half gallon's purchase size: the Food Adjustment Wizard's replacement milk (F7) is issued by it.
 INSERT INTO ITEMPURCHASESIZE (ITEMPURCHASESIZEID, FOODITEMID, DISTRIBUTIONITEMID, QUANTITY, LINKAGETYPE, LINKEDDISTRIBUTIONITEMID, CONVERSIONFACTOR, CREATEUSERID, CREATEDTTM) VALUES (5, 101, 205, 1, '', 0, 1, 'setup', '2024-01-01');
--- F2 infant formula: the powder formula 103 as a milk-based contract formula, retail (FOODITEMFORMULA and the V_ table
--- the formula picker reads, 009 frmFoodPrescriptionSelectFormula): Use Default and Add Food Item offer it to an infant.
+-- F2 infant formula: the powder formula 103 as a milk-based contract formula, retail (FOODITEMFORMULA, which the formula
+-- picker reads through V_FORMULAITEM, 009 frmFoodPrescriptionSelectFormula): Use Default and Add Food Item offer it to an infant.
 INSERT INTO FOODITEMFORMULA (FOODITEMFORMULAID, FOODITEMID, FORMULATYPE, FORMULATIONBASE, FORMULATIONFORMAT, CLASSIFICATION, SOURCECD, CREATEUSERID, CREATEDTTM) VALUES (1, 103, 'C', '1', 'P', '', '1', 'setup', '2024-01-01');
-INSERT INTO V_FORMULAITEM (FOODITEMID, FOODITEMFORMULAID, CLASSIFICATIONCODE, DESCRIPTION, ACTIVE, FORMULATYPE, FORMULATIONBASE, SOURCECD, BASEFOODCATEGORYID, EFFECTIVEDATE, EXPIRATIONDATE, SortOrder) VALUES (103, 1, '', 'Infant formula, powder', 'Y', 'C', '1', '1', 'A', '2020-01-01', '2099-12-31', 3);
+-- A formula added in U1 takes the next id.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('FOODITEMFORMULA', 1);
+-- The formula types (046 Enums.FormulaTypeEnum: the picker's contract, non-contract and special lists), classifications
+-- and formats U1's food item wizard offers a formula (066 frmFoodItemWizardStep3; a formula is saved with its class).
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('FORMULATYPE', 'C', 'Contract', 1, 'Y', 'Y', 'N'), ('FORMULATYPE', 'N', 'Non-contract', 2, 'Y', 'Y', 'N'), ('FORMULATYPE', 'S', 'Special', 3, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('FORMULACLASS', '1', 'Standard infant formula', 1, 'Y', 'Y', 'N'), ('FORMULACLASS', '2', 'Exempt infant formula', 2, 'Y', 'Y', 'N'), ('FORMULACLASS', '3', 'WIC-eligible nutritional', 3, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('FORMULATIONFORMAT', 'P', 'Powder', 1, 'Y', 'Y', 'N'), ('FORMULATIONFORMAT', 'C', 'Concentrate', 2, 'Y', 'Y', 'N'), ('FORMULATIONFORMAT', 'R', 'Ready to feed', 3, 'Y', 'Y', 'N');
 
 -- FOODPACKAGE, FOODPACKAGEITEM: one default package a WIC category (the DEFAULT_FOOD_PKG_* rules name them).
 INSERT INTO FOODPACKAGE (FOODPACKAGEID, DESCRIPTION, WICSTATUS, AGECATEGORYID, CREATEUSERID, CREATEDTTM) VALUES (1, 'Pregnant', 'P', '1', 'setup', '2024-01-01');
@@ -1125,14 +1127,6 @@ INSERT INTO FOODINSTRUMENTTYPEITEM (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUAN
 INSERT INTO FOODINSTRUMENTTYPEITEM (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('10001', 202, 2, 'setup', '2024-01-01');
 INSERT INTO FOODINSTRUMENTTYPEITEM (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('10002', 203, 9, 'setup', '2024-01-01');
 INSERT INTO FOODINSTRUMENTTYPEITEM (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('10003', 201, 4, 'setup', '2024-01-01');
-INSERT INTO V_FOODINSTRUMENTTYPE_FOODITEMS (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, WICSTATUS) VALUES ('10001', 201, 4, 'P');
-INSERT INTO V_FOODINSTRUMENTTYPE_FOODITEMS (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, WICSTATUS) VALUES ('10001', 202, 2, 'P');
-INSERT INTO V_FOODINSTRUMENTTYPE_FOODITEMS (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, WICSTATUS) VALUES ('10001', 201, 4, 'B');
-INSERT INTO V_FOODINSTRUMENTTYPE_FOODITEMS (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, WICSTATUS) VALUES ('10001', 202, 2, 'B');
-INSERT INTO V_FOODINSTRUMENTTYPE_FOODITEMS (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, WICSTATUS) VALUES ('10001', 201, 4, 'N');
-INSERT INTO V_FOODINSTRUMENTTYPE_FOODITEMS (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, WICSTATUS) VALUES ('10001', 202, 2, 'N');
-INSERT INTO V_FOODINSTRUMENTTYPE_FOODITEMS (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, WICSTATUS) VALUES ('10002', 203, 9, 'I');
-INSERT INTO V_FOODINSTRUMENTTYPE_FOODITEMS (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY, WICSTATUS) VALUES ('10003', 201, 4, 'C');
 
 -- CheckLayout, CHECKLAYOUTFIELD, CHECKLAYOUTDETAIL, CHECKFONT: the state's custom check layout, not in use (the checks
 -- print on the standard layout), with the fields it places and the printer fonts they take.
@@ -2234,10 +2228,6 @@ INSERT INTO DuplicateParticipantConfiguration (FieldCriteriaID, DisplayName, Tab
 -- DirectDistribution (001) opens on the choice of its inventory location (frmLocation, 051 InventoryManager
 -- GetInventoryLocations): the state office's store room.
 INSERT OR IGNORE INTO INVENTORYLOCATION (INVENTORYLOCATIONID, LOCATIONID, NAME, LOCATIONISCLINIC) VALUES (1, 1, 'State Office Store Room', 'N');
--- D1 the food package (grocery) lists the counter finds by household, list id, WIC id or name (001 frmGroceryListSearch,
--- 048 GroceryListManager.Search): two households' lists of the month from the database's making.
-INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE, AUTHORIZEDREPNAME) SELECT '00000101', '00000101', 'Rivera', 'Ana', 'M', '50000001', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'Luis Rivera';
-INSERT INTO V_DIRECTDIST_GROCERY_LIST (HOUSEHOLDID, STATEWICID, LASTNAME, FIRSTNAME, MIDDLEINITIAL, SERIALNO, FIRSTUSEDATE, LASTUSEDATE) SELECT '00000102', '00000102', 'Moss', 'Lee', NULL, '50000002', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day');
 -- D3 the participants of those lists, of the Central Clinic (the food distribution reports give their redemptions by
 -- agency and clinic), two pregnant women registered by clinic1 (P2: the folder shows the WIC category, which it looks up
 -- by WICSTATUS, and the demographics page asks for her staff member, race, identity and residency proofs).
@@ -2259,8 +2249,12 @@ INSERT INTO WOMAN (STATEWICID, LOWBIRTHWEIGHT, PREMATUREBIRTH, NEONATALDEATH, DI
 -- the counter: milk and cereal by the package, fruits and vegetables in cents of cash value), and the UPCs and PLUs the
 -- counter takes for them (EbtAuthorizedUpc: a UPC's item, price and package; PLU 4011 is weighed and priced from the
 -- CVB inventory).
-INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, SERIALNO, DELIVERYSYSTEMTYPE, ISSUEDCODE, CREATEUSERID, CREATEDTTM) VALUES (70001, '50000001', 'D', 'Y', 'setup', '2024-01-01');
-INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, SERIALNO, DELIVERYSYSTEMTYPE, ISSUEDCODE, CREATEUSERID, CREATEDTTM) VALUES (70002, '50000002', 'D', 'Y', 'setup', '2024-01-01');
+-- D1 the food package (grocery) lists the counter finds by household, list id, WIC id or name (001 frmGroceryListSearch,
+-- 048 GroceryListManager.Search through V_DIRECTDIST_GROCERY_LIST): the two women's sets of the month from the
+-- database's making, one direct-distribution food instrument each.
+INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, ISSUEDDATE, PARTICIPATIONDATE, FIRSTUSEDATE, LASTUSEDATE, WICSTATUS, COMPLIANCEBUY, CREATEUSERID, CREATEDTTM) SELECT 70000 + n, '0000010' || n, '010', '011', strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y%m', 'now'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month'), strftime('%Y-%m-%d 00:00:00.000', 'now', 'start of month', '+1 month', '-1 day'), 'P', 'N', 'setup', '2024-01-01' FROM (SELECT 1 AS n UNION ALL SELECT 2);
+INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, DELIVERYSYSTEMTYPE, ISSUEDCODE, CREATEUSERID, CREATEDTTM) VALUES (70001, 70001, '50000001', 'D', 'Y', 'setup', '2024-01-01');
+INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, DELIVERYSYSTEMTYPE, ISSUEDCODE, CREATEUSERID, CREATEDTTM) VALUES (70002, 70002, '50000002', 'D', 'Y', 'setup', '2024-01-01');
 -- Benefits printed from here on take serial numbers of eight digits (GetNextSerialNumber), as the shipped ones and the
 -- bank's paid files have them: a compliance buy's returned benefit is looked up by its number padded to eight.
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('FOODINSTRUMENTSERIALNO', 10000000);
