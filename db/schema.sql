@@ -10070,14 +10070,16 @@ CREATE TABLE V_AveActualPriceComparison (
     AVGPrice int NULL
 );
 
--- V_AVGMAXPRICE (a view in the product; a table here): Mapping/FoodItemPriceMapping.vb
-CREATE TABLE V_AVGMAXPRICE (
-    PEERGROUP int NOT NULL,
-    FOODINSTRUMENTTYPE varchar(5) NULL,
-    MAXPRICE decimal(18,2) NULL,
-    AVERAGEPRICE decimal(18,2) NULL,
-    PRIMARY KEY (PEERGROUP)
-);
+-- V_AVGMAXPRICE: Mapping/FoodItemPriceMapping.vb (059 VendorManager SavePeerGroupFoodInstrumentPrice and
+-- RecalculateAllPeerPrices update PEERGROUPFOODINSTTYPEPRICE from it). Per peer group and food instrument type, the
+-- prices of the type's items (FOODINSTRUMENTTYPEITEM) at the peer group's average and maximum price of each item
+-- (PEERGROUPFOODITEM) times the item's quantity, summed.
+CREATE VIEW V_AVGMAXPRICE AS
+SELECT p.PEERGROUP, t.FOODINSTRUMENTTYPE, CAST(ROUND(SUM(p.MAXPRICE * t.QUANTITY), 2) AS decimal(18,2)) AS MAXPRICE,
+       CAST(ROUND(SUM(p.AVERAGEPRICE * t.QUANTITY), 2) AS decimal(18,2)) AS AVERAGEPRICE
+FROM FOODINSTRUMENTTYPEITEM t
+JOIN PEERGROUPFOODITEM p ON p.DISTRIBUTIONITEMID = t.DISTRIBUTIONITEMID
+GROUP BY p.PEERGROUP, t.FOODINSTRUMENTTYPE;
 
 -- V_CORPORATEPARENT (059 Mapping/V_CorporateParentMapping.vb, dsCorporateParentAC; the corporate parents' list of the
 -- web services): each corporate parent with its mailing (Mail) and bank statement (Bank) address (AddressCrossRef of
@@ -10178,21 +10180,17 @@ CREATE TABLE V_EVENTFOLLOWUP_ACTIONDATE (
     PHYSICALSTATECD varchar(2) NULL
 );
 
--- V_FOODBASKETITEMS (a view in the product; a table here): Mapping/FoodBasketItemMapping.vb
-CREATE TABLE V_FOODBASKETITEMS (
-    DISTRIBUTIONITEMID int NULL,
-    DESCRIPTION varchar(60) NULL,
-    PEERGROUP int NOT NULL,
-    FOODBASKET varchar(1) NULL,
-    QUANTITY int NULL,
-    AVERAGEPRICE decimal(18,2) NULL,
-    OVERRIDEPRICE decimal(18,2) NULL,
-    MAXPRICE decimal(18,2) NULL,
-    LASTMODIFIEDUSER varchar(10) NULL,
-    LASTMODIFIEDDATE datetime NULL,
-    PriceSurveySortValue int NOT NULL,
-    PRIMARY KEY (PEERGROUP, PriceSurveySortValue)
-);
+-- V_FOODBASKETITEMS: Mapping/FoodBasketItemMapping.vb (059 VendorManager GetFoodBasketItems: 040 Peer Group Pricing's
+-- Food Basket and Peer Group Average grids; V_VENDOR_FOODPRICES). Each food item of a peer group (PEERGROUPFOODITEM)
+-- with its description, its basket flag and quantity, its prices, who changed it last and when, and its base food
+-- category's order in the price survey.
+CREATE VIEW V_FOODBASKETITEMS AS
+SELECT p.DISTRIBUTIONITEMID, f.DESCRIPTION, p.PEERGROUP, p.FOODBASKET, p.FOODBASKETQTY AS QUANTITY, p.AVERAGEPRICE,
+       p.OVERRIDEPRICE, p.MAXPRICE, COALESCE(p.MODIFYUSERID, p.CREATEUSERID) AS LASTMODIFIEDUSER,
+       COALESCE(p.MODIFYDTTM, p.CREATEDTTM) AS LASTMODIFIEDDATE, c.PRICESURVEYSORTVALUE AS PriceSurveySortValue
+FROM PEERGROUPFOODITEM p
+JOIN FOODDISTRIBUTIONITEM f ON f.DISTRIBUTIONITEMID = p.DISTRIBUTIONITEMID
+LEFT JOIN BASEFOODCATEGORY c ON c.BASEFOODCATEGORYID = f.BASEFOODCATEGORYID;
 
 -- V_GETALLVENDOR (a view in the product; a table here): Mapping/AllVendorMapping.vb
 CREATE TABLE V_GETALLVENDOR (
@@ -10512,28 +10510,22 @@ CREATE TABLE V_VENDORS_BY_COUNTY (
     MonthOfRedemption varchar(6) NULL
 );
 
--- V_VENDOR_BILLING_STMT_REPORTITEMS (a view in the product; a table here): Mapping/VendorBillingStmtListItemMapping.vb
-CREATE TABLE V_VENDOR_BILLING_STMT_REPORTITEMS (
-    VENDORID varchar(6) NULL,
-    TRADENAME varchar(50) NULL,
-    PHYSICALADDRESS1 varchar(50) NULL,
-    PHYSICALADDRESS2 varchar(50) NULL,
-    PHYSICALCITY varchar(30) NULL,
-    PHYSICALSTATECD varchar(2) NULL,
-    PHYSICALZIPCODE varchar(9) NULL,
-    TELEPHONE varchar(10) NULL,
-    SERIALNO varchar(8) NULL,
-    VOUCHERBATCHID int NULL,
-    NUMBERVOUCHERS int NULL,
-    REJECTVOUCHER varchar(1) NULL,
-    PRESENTMENTAMT decimal(18,2) NULL,
-    PAIDAMT decimal(18,2) NULL,
-    DATEOPENED datetime NULL,
-    REJECTIONCODE varchar(2) NULL,
-    TOTALPRESENTMENTAMT decimal(18,2) NULL,
-    TOTALPAIDAMT decimal(18,2) NULL,
-    REJECTIONREASON varchar(135) NULL
-);
+-- V_VENDOR_BILLING_STMT_REPORTITEMS: Mapping/VendorBillingStmtListItemMapping.vb (059 VendorManager
+-- GetVendorBillingStatementData: 040 batch details' Print Statement). Each voucher of a batch (VOUCHERRECONCILIATION),
+-- once per rejection reason it has (VOUCHERRECONCILIATIONREJECTION, the REJECTREASON text), with the batch's count and
+-- totals and the vendor's name, telephone and physical address.
+CREATE VIEW V_VENDOR_BILLING_STMT_REPORTITEMS AS
+SELECT b.VENDORID, v.TRADENAME, pa.Address1 AS PHYSICALADDRESS1, pa.Address2 AS PHYSICALADDRESS2, pa.City AS PHYSICALCITY,
+       pa.StateCd AS PHYSICALSTATECD, pa.ZIPCode AS PHYSICALZIPCODE, v.TELEPHONE, r.SERIALNO, b.VOUCHERBATCHID,
+       b.NUMBERVOUCHERS, r.REJECTVOUCHER, r.PRESENTMENTAMT, r.PAIDAMT, b.DATEOPENED, j.REJECTIONCODE,
+       b.TOTALPRESENTMENTAMT, b.TOTALPAIDAMT, d.DESCRIPTION AS REJECTIONREASON
+FROM VOUCHERBATCH b
+JOIN VOUCHERRECONCILIATION r ON r.VOUCHERBATCHID = b.VOUCHERBATCHID
+LEFT JOIN VOUCHERRECONCILIATIONREJECTION j ON j.VOUCHERRECONCILIATIONID = r.VOUCHERRECONCILIATIONID
+LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'REJECTREASON' AND d.EXTERNALID = j.REJECTIONCODE
+LEFT JOIN VENDOR v ON v.VENDORID = b.VENDORID
+LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = b.VENDORID AND px.AddressType = 'Phys'
+LEFT JOIN Address pa ON pa.AddressID = px.AddressID;
 
 -- V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (a view in the product; a table here): Mapping/CivilMoneyPenaltyListItemMapping.vb
 CREATE TABLE V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (
@@ -10742,28 +10734,36 @@ SELECT b.VOUCHERBATCHID, b.VENDORID, v.TRADENAME,
 FROM VOUCHERBATCH b
 LEFT JOIN VENDOR v ON v.VENDORID = b.VENDORID;
 
--- V_VOUCHER_BATCH_VOUCHERS (a view in the product; a table here): Mapping/VoucherBatchVoucherMapping.vb
-CREATE TABLE V_VOUCHER_BATCH_VOUCHERS (
-    VOUCHERRECONCILIATIONID int NULL,
-    VOUCHERBATCHID int NULL,
-    SERIALNO varchar(8) NULL,
-    STATEWICID varchar(8) NULL,
-    Participant varchar(50) NULL,
-    PRESENTMENTAMT decimal(18,2) NULL,
-    PAIDAMT decimal(18,2) NULL
-);
+-- V_VOUCHER_BATCH_VOUCHERS: Mapping/VoucherBatchVoucherMapping.vb (059 VendorManager SearchForVoucherBatchVouchers:
+-- 040 batch details' grid). Each voucher of a batch (VOUCHERRECONCILIATION) with the participant its food instrument
+-- was issued to (FOODINSTRUMENT by serial number, its set's STATEWICID, the member's name) and its amounts.
+CREATE VIEW V_VOUCHER_BATCH_VOUCHERS AS
+SELECT r.VOUCHERRECONCILIATIONID, r.VOUCHERBATCHID, r.SERIALNO, s.STATEWICID,
+       CASE WHEN m.STATEWICID IS NOT NULL THEN RTRIM(COALESCE(m.LASTNAME, '')) || ', ' || COALESCE(m.FIRSTNAME, '') END AS Participant,
+       r.PRESENTMENTAMT, r.PAIDAMT
+FROM VOUCHERRECONCILIATION r
+LEFT JOIN FOODINSTRUMENT f ON f.SERIALNO = r.SERIALNO
+LEFT JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID
+LEFT JOIN MEMBER m ON m.STATEWICID = s.STATEWICID;
 
--- V_VOUCHER_DETAIL (a view in the product; a table here): Mapping/VoucherDetailItemMapping.vb
-CREATE TABLE V_VOUCHER_DETAIL (
-    VOUCHERBATCHID int NULL,
-    SERIALNO varchar(8) NULL,
-    DISTRIBUTIONITEMID int NULL,
-    ITEMQUANTITY int NULL,
-    DESCRIPTION varchar(60) NULL,
-    MAXAMOUNT decimal(18,2) NULL,
-    ALLOWQUANTITY int NULL,
-    ALLOWAMOUNT decimal(18,2) NULL
-);
+-- V_VOUCHER_DETAIL: Mapping/VoucherDetailItemMapping.vb (059 VendorManager SearchForVoucherDetail: 040 voucher
+-- details' items, found by serial number for a batch). Each item of a food instrument (FOODINSTRUMENTITEM) for every
+-- voucher batch, with its description, the quantity issued and its maximum amount at the peer group's maximum price
+-- of the batch's vendor (PEERGROUPFOODITEM); the quantity and amount allowed are the voucher's own once it is in the
+-- batch (VOUCHERRECONCILIATIONITEM), else the quantity issued and the maximum amount.
+CREATE VIEW V_VOUCHER_DETAIL AS
+SELECT b.VOUCHERBATCHID, f.SERIALNO, i.DISTRIBUTIONITEMID, CAST(i.ITEMQUANTITY AS int) AS ITEMQUANTITY, d.DESCRIPTION,
+       CAST(ROUND(p.MAXPRICE * i.ITEMQUANTITY, 2) AS decimal(18,2)) AS MAXAMOUNT,
+       COALESCE(ri.ITEMQUANTITYALLOWED, CAST(i.ITEMQUANTITY AS int)) AS ALLOWQUANTITY,
+       CAST(COALESCE(ri.AMTALLOWED, ROUND(p.MAXPRICE * i.ITEMQUANTITY, 2)) AS decimal(18,2)) AS ALLOWAMOUNT
+FROM FOODINSTRUMENT f
+JOIN FOODINSTRUMENTITEM i ON i.FOODINSTRUMENTID = f.FOODINSTRUMENTID
+JOIN VOUCHERBATCH b
+LEFT JOIN FOODDISTRIBUTIONITEM d ON d.DISTRIBUTIONITEMID = i.DISTRIBUTIONITEMID
+LEFT JOIN VENDOR v ON v.VENDORID = b.VENDORID
+LEFT JOIN PEERGROUPFOODITEM p ON p.PEERGROUP = v.PEERGROUP AND p.DISTRIBUTIONITEMID = i.DISTRIBUTIONITEMID
+LEFT JOIN VOUCHERRECONCILIATION r ON r.VOUCHERBATCHID = b.VOUCHERBATCHID AND r.SERIALNO = f.SERIALNO
+LEFT JOIN VOUCHERRECONCILIATIONITEM ri ON ri.VOUCHERRECONCILIATIONID = r.VOUCHERRECONCILIATIONID AND ri.DISTRIBUTIONITEMID = i.DISTRIBUTIONITEMID;
 
 -- V_VOUCHER_RECONCILIATION (a view in the product; a table here): Mapping/VoucherReconciliationViewItemMapping.vb
 CREATE TABLE V_VOUCHER_RECONCILIATION (
