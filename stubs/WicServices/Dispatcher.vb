@@ -77,7 +77,8 @@ Namespace Global.WicServicesStandIn
             {"SystemService.SaveAddressRecord", "SaveAddress"},
             {"SystemService.SaveAddressCrossRefRecord", "SaveAddressCrossRef"},
             {"VendorServices.DeleteOwner", "DeletePartnershipOwner"},
-            {"VendorServices.SubmitEmailJob", "SendEmail"}
+            {"VendorServices.SubmitEmailJob", "SendEmail"},
+            {"VendorServices.SavePeerGroupFoodItem", "SavePeerGroupFoodItems"} ' no offline branch: the windows send a collection
         }
 
         ''' <summary>The client proxies' operations by service and operation name: what the client sends and reads.</summary>
