@@ -1296,23 +1296,6 @@ CREATE TABLE RESOURCESCHEDULE (
     PRIMARY KEY (AGENCYID, SERVICESITEID, APPOINTMENTRESOURCEID, AVAILABILITYDATE, STARTTIME)
 );
 
--- V_CLASS_ATTENDANCE (a view in the product; a table here): WIC/Calendar/Mapping/ClassAttendanceListItemMapping.vb
-CREATE TABLE V_CLASS_ATTENDANCE (
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    ClassDate datetime NULL,
-    ClassTime varchar(4) NULL,
-    ClassTypeId int NULL,
-    Topic varchar(50) NULL,
-    AppointmentResourceId int NULL,
-    ResourceName varchar(50) NULL,
-    StateWicId varchar(8) NULL,
-    MemberName varchar(50) NULL,
-    EnrollmentKept varchar(1) NULL
-);
-
 -- V_CLASS_ENROLLMENTS_REPORT (a view in the product; a table here): WIC/Calendar/Mapping/ClassEnrollmentReportListItemMapping.vb
 CREATE TABLE V_CLASS_ENROLLMENTS_REPORT (
     GranteeId varchar(11) NULL,
@@ -1395,21 +1378,22 @@ WHERE a.AGENCYID = ''{AGENCYID}'' AND a.SERVICESITEID = ''{SERVICESITEID}''
 GROUP BY a.AGENCYID, a.SERVICESITEID, s.SERVICESITENAME, a.APPOINTMENTDATE, a.APPOINTMENTTYPEID, t.DESCRIPTION
 ORDER BY a.APPOINTMENTDATE, t.DESCRIPTION' AS SQLTEXT;
 
--- V_NOSHOW_APPOINTMENTS (a view in the product; a table here): WIC/Calendar/Mapping/NoShowAppointmentListItemMapping.designer.vb
-CREATE TABLE V_NOSHOW_APPOINTMENTS (
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ClinicName varchar(50) NULL,
-    AppointmentDate datetime NULL,
-    TimeSliceId int NULL,
-    ShortTime varchar(5) NULL,
-    LongTimeStart int NULL,
-    LongTimeEnd int NULL,
-    TotalAppointments int NULL,
-    AppointmentsKept int NULL,
-    AppointmentsMissed int NULL
-);
+-- V_NOSHOW_APPOINTMENTS: WIC/Calendar/Mapping/NoShowAppointmentListItemMapping.designer.vb (043 CalendarManager
+-- GetNoshowAppointments: P8 No-Show report, 062 NoShowAppointmentInvoker, by agency, clinics and date). In the product a
+-- view: the clinic's appointments of each day by the hour they start (TimeSliceId the hour, ShortTime 'HH:00',
+-- LongTimeStart/End HHMM of the hour's first and last minute): how many, how many kept and how many missed (not kept,
+-- dated before today, as V_KEPT_VS_MISSED_APPOINTMENT counts them), with the agency's and clinic's names.
+CREATE VIEW V_NOSHOW_APPOINTMENTS AS
+SELECT ap.AGENCYID AS AgencyId, a.NAME AS AgencyName, ap.SERVICESITEID AS ServiceSiteId, s.SERVICESITENAME AS ClinicName,
+       ap.APPOINTMENTDATE AS AppointmentDate, CAST(substr(ap.APPOINTMENTTIME, 1, 2) AS int) AS TimeSliceId,
+       substr(ap.APPOINTMENTTIME, 1, 2) || ':00' AS ShortTime, CAST(substr(ap.APPOINTMENTTIME, 1, 2) AS int) * 100 AS LongTimeStart,
+       CAST(substr(ap.APPOINTMENTTIME, 1, 2) AS int) * 100 + 59 AS LongTimeEnd, COUNT(*) AS TotalAppointments,
+       SUM(CASE WHEN ap.APPOINTMENTKEPT = 'Y' THEN 1 ELSE 0 END) AS AppointmentsKept,
+       SUM(CASE WHEN IFNULL(ap.APPOINTMENTKEPT, 'N') <> 'Y' AND ap.APPOINTMENTDATE < date('now', 'localtime') THEN 1 ELSE 0 END) AS AppointmentsMissed
+FROM APPOINTMENT ap
+LEFT JOIN AGENCY a ON a.AGENCYID = ap.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = ap.AGENCYID AND s.SERVICESITEID = ap.SERVICESITEID
+GROUP BY ap.AGENCYID, a.NAME, ap.SERVICESITEID, s.SERVICESITENAME, ap.APPOINTMENTDATE, substr(ap.APPOINTMENTTIME, 1, 2);
 
 -- V_Schedules (a view in the product; a table here): WIC/Calendar/Mapping/AppointmentListItemMapping.vb, WIC/Calendar/Mapping/HouseholdScheduleListItemMapping.vb, WIC/Calendar/Mapping/ParticipantScheduleListItemMapping.designer.vb, WIC/Calendar/Mapping/ScheduleListItemMapping.designer.vb
 CREATE TABLE V_Schedules (
@@ -1620,17 +1604,19 @@ CREATE TABLE STATUSASSIGNEDCASELOADSS (
     PRIMARY KEY (AGENCYID, SERVICESITEID, WICSTATUS)
 );
 
--- V_AGENCY_WICSTATUS_BASE_CASELOAD (a view in the product; a table here): Mapping/AgencyCaseLoadListItemMapping.vb
-CREATE TABLE V_AGENCY_WICSTATUS_BASE_CASELOAD (
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    TotalAssignedCaseLoad int NULL,
-    PregnantCaseLoad int NULL,
-    ChildCaseLoad int NULL,
-    InfantCaseLoad int NULL,
-    NonBreastFeedingCaseLoad int NULL,
-    BreastFeedingCaseLoad int NULL
-);
+-- V_AGENCY_WICSTATUS_BASE_CASELOAD: 044 Mapping/AgencyCaseLoadListItemMapping.vb (ParticipantManager
+-- GetAgencyCaseLoadListItems: 060 Assigned Caseload when caseloads are kept per agency, CASELOAD_BY_SERVICESITE off). In
+-- the product a view: each agency with the caseload assigned to it (ASSIGNEDCASELOAD) and its part by WIC category
+-- (STATUSASSIGNEDCASELOAD: P, C, I, N, B), 0 where none is kept, as V_CLINIC_WICSTATUS_BASE_CASELOAD has it per clinic.
+CREATE VIEW V_AGENCY_WICSTATUS_BASE_CASELOAD AS
+SELECT g.AGENCYID AS AgencyId, g.NAME AS AgencyName, COALESCE(a.TOTALASSIGNEDCASELOAD, 0) AS TotalAssignedCaseLoad,
+       COALESCE((SELECT SUM(x.ASSIGNEDCASELOAD) FROM STATUSASSIGNEDCASELOAD x WHERE x.AGENCYID = g.AGENCYID AND x.WICSTATUS = 'P'), 0) AS PregnantCaseLoad,
+       COALESCE((SELECT SUM(x.ASSIGNEDCASELOAD) FROM STATUSASSIGNEDCASELOAD x WHERE x.AGENCYID = g.AGENCYID AND x.WICSTATUS = 'C'), 0) AS ChildCaseLoad,
+       COALESCE((SELECT SUM(x.ASSIGNEDCASELOAD) FROM STATUSASSIGNEDCASELOAD x WHERE x.AGENCYID = g.AGENCYID AND x.WICSTATUS = 'I'), 0) AS InfantCaseLoad,
+       COALESCE((SELECT SUM(x.ASSIGNEDCASELOAD) FROM STATUSASSIGNEDCASELOAD x WHERE x.AGENCYID = g.AGENCYID AND x.WICSTATUS = 'N'), 0) AS NonBreastFeedingCaseLoad,
+       COALESCE((SELECT SUM(x.ASSIGNEDCASELOAD) FROM STATUSASSIGNEDCASELOAD x WHERE x.AGENCYID = g.AGENCYID AND x.WICSTATUS = 'B'), 0) AS BreastFeedingCaseLoad
+FROM AGENCY g
+LEFT JOIN ASSIGNEDCASELOAD a ON a.AGENCYID = g.AGENCYID;
 
 -- V_BF_CERTIFICATION_PERIODS (a view in the product; a table here): Mapping/BFCertificationPeriodsListItemMapping.vb
 CREATE TABLE V_BF_CERTIFICATION_PERIODS (
@@ -1884,34 +1870,6 @@ JOIN (SELECT s.AGENCYID, s.SERVICESITEID, s.WICSTATUS, s.PRIORITY, COUNT(*) AS T
   GROUP BY s.AGENCYID, s.SERVICESITEID, s.WICSTATUS, s.PRIORITY) t
  ON t.AGENCYID = g.AGENCYID AND t.SERVICESITEID = g.SERVICESITEID AND IFNULL(t.WICSTATUS, '''') = IFNULL(g.WICSTATUS, '''')
  AND IFNULL(t.PRIORITY, '''') = IFNULL(g.PRIORITY, '''')' AS SQLTEXT;
-
--- V_FORMULA_COMPLIANCE_ITEMS (a view in the product; a table here): Mapping/FormulaComplianceListItemMapping.vb, Mapping/FormulaContNContReportListItemMapping.vb
-CREATE TABLE V_FORMULA_COMPLIANCE_ITEMS (
-    WICStatus varchar(1) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    ServiceSiteName varchar(50) NULL,
-    PARTICIPATIONCYM int NULL,
-    CountContMilkCon int NULL,
-    CountContMilkPow int NULL,
-    CountContReadyMilk int NULL,
-    CountContSoyCon int NULL,
-    CountContSoyPow int NULL,
-    CountContReadySoy int NULL,
-    CountNContMilkCon int NULL,
-    CountNContMilkPow int NULL,
-    CountNContReadyMilk int NULL,
-    CountNContSoyCon int NULL,
-    CountNContSoyPow int NULL,
-    CountNContReadySoy int NULL,
-    CountMilkSpecialCont int NULL,
-    CountMilkSpecialPow int NULL,
-    CountReadyMilkSpecial int NULL,
-    CountSoySpecialCont int NULL,
-    CountSoySpecialPow int NULL,
-    CountReadySoySpecial int NULL
-);
 
 -- V_FORMULA_USAGE_ITEMS: the query text of the Formula Usage report (044 CaseLoadManager.GetFormualUsageItems, 062
 -- frmStateOfficeReportList): the formula (food distribution items of base category A) issued to each participant (the household's mailing address) on
@@ -3341,6 +3299,38 @@ CREATE TABLE PARTICIPANTFORMULA (
     CREATEUSERID varchar(20) NULL,
     CREATEDTTM datetime NULL
 );
+
+-- V_FORMULA_COMPLIANCE_ITEMS (after the table it reads): Mapping/FormulaComplianceListItemMapping.vb (044 CaseLoadManager
+-- GetFormulaComplianceReportItems: P8 state Formula Compliance, by participation month CCYYMM). In the product a view:
+-- the participants issued formula (PARTICIPANTFORMULA, which the month end writes; voided instruments left out) by WIC
+-- status, agency, clinic and month, each counted once a kind: contract (FORMULATYPE C), non-contract (N) or special (S),
+-- milk (FORMULATIONBASE M) or soy (S) based, concentrate (FORMULATIONFORMAT C), powder (P) or ready to feed (R).
+CREATE VIEW V_FORMULA_COMPLIANCE_ITEMS AS
+SELECT pf.WICSTATUS AS WICStatus, pf.AGENCYID AS AgencyId, a.NAME AS AgencyName, pf.SERVICESITEID AS ServiceSiteId,
+       s.SERVICESITENAME AS ServiceSiteName, CAST(pf.PARTICIPATIONCYM AS int) AS PARTICIPATIONCYM,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'C' AND pf.FORMULATIONBASE = 'M' AND pf.FORMULATIONFORMAT = 'C' THEN pf.STATEWICID END) AS CountContMilkCon,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'C' AND pf.FORMULATIONBASE = 'M' AND pf.FORMULATIONFORMAT = 'P' THEN pf.STATEWICID END) AS CountContMilkPow,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'C' AND pf.FORMULATIONBASE = 'M' AND pf.FORMULATIONFORMAT = 'R' THEN pf.STATEWICID END) AS CountContReadyMilk,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'C' AND pf.FORMULATIONBASE = 'S' AND pf.FORMULATIONFORMAT = 'C' THEN pf.STATEWICID END) AS CountContSoyCon,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'C' AND pf.FORMULATIONBASE = 'S' AND pf.FORMULATIONFORMAT = 'P' THEN pf.STATEWICID END) AS CountContSoyPow,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'C' AND pf.FORMULATIONBASE = 'S' AND pf.FORMULATIONFORMAT = 'R' THEN pf.STATEWICID END) AS CountContReadySoy,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'N' AND pf.FORMULATIONBASE = 'M' AND pf.FORMULATIONFORMAT = 'C' THEN pf.STATEWICID END) AS CountNContMilkCon,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'N' AND pf.FORMULATIONBASE = 'M' AND pf.FORMULATIONFORMAT = 'P' THEN pf.STATEWICID END) AS CountNContMilkPow,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'N' AND pf.FORMULATIONBASE = 'M' AND pf.FORMULATIONFORMAT = 'R' THEN pf.STATEWICID END) AS CountNContReadyMilk,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'N' AND pf.FORMULATIONBASE = 'S' AND pf.FORMULATIONFORMAT = 'C' THEN pf.STATEWICID END) AS CountNContSoyCon,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'N' AND pf.FORMULATIONBASE = 'S' AND pf.FORMULATIONFORMAT = 'P' THEN pf.STATEWICID END) AS CountNContSoyPow,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'N' AND pf.FORMULATIONBASE = 'S' AND pf.FORMULATIONFORMAT = 'R' THEN pf.STATEWICID END) AS CountNContReadySoy,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'S' AND pf.FORMULATIONBASE = 'M' AND pf.FORMULATIONFORMAT = 'C' THEN pf.STATEWICID END) AS CountMilkSpecialCont,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'S' AND pf.FORMULATIONBASE = 'M' AND pf.FORMULATIONFORMAT = 'P' THEN pf.STATEWICID END) AS CountMilkSpecialPow,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'S' AND pf.FORMULATIONBASE = 'M' AND pf.FORMULATIONFORMAT = 'R' THEN pf.STATEWICID END) AS CountReadyMilkSpecial,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'S' AND pf.FORMULATIONBASE = 'S' AND pf.FORMULATIONFORMAT = 'C' THEN pf.STATEWICID END) AS CountSoySpecialCont,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'S' AND pf.FORMULATIONBASE = 'S' AND pf.FORMULATIONFORMAT = 'P' THEN pf.STATEWICID END) AS CountSoySpecialPow,
+       COUNT(DISTINCT CASE WHEN pf.FORMULATYPE = 'S' AND pf.FORMULATIONBASE = 'S' AND pf.FORMULATIONFORMAT = 'R' THEN pf.STATEWICID END) AS CountReadySoySpecial
+FROM PARTICIPANTFORMULA pf
+LEFT JOIN AGENCY a ON a.AGENCYID = pf.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = pf.AGENCYID AND s.SERVICESITEID = pf.SERVICESITEID
+WHERE pf.VOIDEDDATE IS NULL
+GROUP BY pf.WICSTATUS, pf.AGENCYID, a.NAME, pf.SERVICESITEID, s.SERVICESITENAME, pf.PARTICIPATIONCYM;
 
 -- FORMULAPACKAGE: a formula format's package sizes (041 ParticipantFormula, 044 the Summary Statistics Supplemental
 -- report's formula section and CaseLoadManager's package counts)
@@ -7086,19 +7076,36 @@ CREATE TABLE V_CHECKPICKUPLISTITEMS (
     AMOUNTBREASTFEEDING varchar(1) NULL
 );
 
--- V_CLIENTSUMMARYBYSERVICETYPE (a view in the product; a table here): Mapping/Mappings.vb
-CREATE TABLE V_CLIENTSUMMARYBYSERVICETYPE (
-    AgencyId varchar(3) NULL,
-    QualifyingDate datetime NULL,
-    ServiceSiteId varchar(3) NULL,
-    SERVICESITENAME varchar(50) NULL,
-    CertWicStatus varchar(1) NULL,
-    CertAssignedPriority varchar(1) NULL,
-    InitialCertificationCount varchar(255) NULL,
-    SubSequentCertificationCount varchar(255) NULL,
-    FoodPrescriptionChange varchar(255) NULL,
-    CheckPickupCount varchar(255) NULL
-);
+-- V_CLIENTSUMMARYBYSERVICETYPE: Mapping/Mappings.vb ClientSummaryListItemMapping (055 ParticipantManager
+-- GetClientSummaryByServiceType: P8 clinic Client Summary by Service Type, by agency, clinics and date). In the product a
+-- view: by agency, clinic, day, WIC status and priority, the certifications made that day (CERTCONTACT effective that
+-- day, not found ineligible): a member's first (initial) or a later one (subsequent); the food prescriptions that
+-- changed a member's earlier one (FOODPRESCRIPTION, the member's clinic and current certification's priority); the
+-- participants who picked up benefits (FOODINSTRUMENTSET issued that day).
+CREATE VIEW V_CLIENTSUMMARYBYSERVICETYPE AS
+SELECT t.AGENCYID AS AgencyId, t.DAY AS QualifyingDate, t.SERVICESITEID AS ServiceSiteId, s.SERVICESITENAME AS SERVICESITENAME,
+       t.WICSTATUS AS CertWicStatus, t.PRIORITY AS CertAssignedPriority, SUM(t.INIT) AS InitialCertificationCount,
+       SUM(t.SUBSEQ) AS SubSequentCertificationCount, SUM(t.FPCHANGE) AS FoodPrescriptionChange, SUM(t.PICKUP) AS CheckPickupCount
+FROM (SELECT c.AGENCYID, c.SERVICESITEID, date(c.CERTEFFECTIVEDATE) || ' 00:00:00.000' AS DAY, c.CERTWICSTATUS AS WICSTATUS,
+             c.CERTASSIGNEDPRIORITY AS PRIORITY,
+             CASE WHEN p.CERTIFICATIONID IS NULL THEN 1 ELSE 0 END AS INIT, CASE WHEN p.CERTIFICATIONID IS NULL THEN 0 ELSE 1 END AS SUBSEQ,
+             0 AS FPCHANGE, 0 AS PICKUP
+      FROM CERTCONTACT c
+      LEFT JOIN CERTCONTACT p ON p.CERTIFICATIONID = (SELECT MAX(p2.CERTIFICATIONID) FROM CERTCONTACT p2 WHERE p2.STATEWICID = c.STATEWICID
+                AND p2.CERTIFICATIONID < c.CERTIFICATIONID AND p2.CERTEFFECTIVEDATE < '9999-12-31' AND p2.CERTINELIGIBLEDATE IS NULL)
+      WHERE c.CERTEFFECTIVEDATE < '9999-12-31' AND c.CERTINELIGIBLEDATE IS NULL
+      UNION ALL
+      SELECT m.AGENCYID, m.SERVICESITEID, date(f.PRESCRIPTIONDATE) || ' 00:00:00.000', f.WICSTATUS, c.CERTASSIGNEDPRIORITY, 0, 0, 1, 0
+      FROM FOODPRESCRIPTION f
+      JOIN MEMBER m ON m.STATEWICID = f.STATEWICID
+      LEFT JOIN CERTCONTACT c ON c.CERTIFICATIONID = m.CERTIFICATIONID
+      WHERE EXISTS (SELECT 1 FROM FOODPRESCRIPTION f2 WHERE f2.STATEWICID = f.STATEWICID AND f2.PRESCRIPTIONDATE < f.PRESCRIPTIONDATE)
+      UNION ALL
+      SELECT x.AGENCYID, x.SERVICESITEID, x.DAY, x.WICSTATUS, x.PRIORITY, 0, 0, 0, 1
+      FROM (SELECT DISTINCT fs.AGENCYID, fs.SERVICESITEID, date(fs.ISSUEDDATE) || ' 00:00:00.000' AS DAY, fs.WICSTATUS, fs.PRIORITY, fs.STATEWICID
+            FROM FOODINSTRUMENTSET fs) x) t
+LEFT JOIN SERVICESITE s ON s.AGENCYID = t.AGENCYID AND s.SERVICESITEID = t.SERVICESITEID
+GROUP BY t.AGENCYID, t.DAY, t.SERVICESITEID, s.SERVICESITENAME, t.WICSTATUS, t.PRIORITY;
 
 -- V_DICONTACT_ITEMS (a view in the product; a table here): Mapping/DietIntakeContactItemMapping.vb
 CREATE TABLE V_DICONTACT_ITEMS (
@@ -7233,16 +7240,21 @@ SELECT m.STATEWICID, m.HOUSEHOLDID, IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.L
 FROM MEMBER m JOIN POSTPARTUM p ON p.STATEWICID = m.STATEWICID
 WHERE p.ACTDELIVDATE IS NOT NULL;
 
--- V_HOWHEARD (a view in the product; a table here): Mapping/Mappings.2.vb
-CREATE TABLE V_HOWHEARD (
-    AGENCYID varchar(3) NULL,
-    AGENCYNAME varchar(50) NULL,
-    CLINICID varchar(3) NULL,
-    SERVICESITENAME varchar(50) NULL,
-    APPLICATIONDATE datetime NULL,
-    HOWHEARDABOUTWIC varchar(135) NULL,
-    QUANTITY int NULL
-);
+-- V_HOWHEARD: Mapping/Mappings.2.vb ReferringAgencyListItemMapping (055 ParticipantManager.GetReferringAgencies: P8
+-- state/CAS How Clients Heard About WIC, by agency, clinics and application date). In the product a view: the members
+-- who applied, by agency, clinic, day of application and how their household heard of WIC (dictionary HOWHEARD), with
+-- the agency's and clinic's names.
+CREATE VIEW V_HOWHEARD AS
+SELECT m.AGENCYID AS AGENCYID, a.NAME AS AGENCYNAME, m.SERVICESITEID AS CLINICID, s.SERVICESITENAME AS SERVICESITENAME,
+       date(m.APPLICATIONDATE) || ' 00:00:00.000' AS APPLICATIONDATE, COALESCE(d.DESCRIPTION, h.HOWHEARDABOUTWIC) AS HOWHEARDABOUTWIC,
+       COUNT(*) AS QUANTITY
+FROM MEMBER m
+JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'HOWHEARD' AND d.EXTERNALID = h.HOWHEARDABOUTWIC
+LEFT JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = m.AGENCYID AND s.SERVICESITEID = m.SERVICESITEID
+WHERE m.APPLICATIONDATE IS NOT NULL
+GROUP BY m.AGENCYID, a.NAME, m.SERVICESITEID, s.SERVICESITENAME, date(m.APPLICATIONDATE), COALESCE(d.DESCRIPTION, h.HOWHEARDABOUTWIC);
 
 -- V_INELIGIBILITY (a view in the product; a table here): Mapping/IneligibleMemberListItemMapping.vb
 CREATE TABLE V_INELIGIBILITY (
@@ -7493,26 +7505,25 @@ LEFT JOIN ANTHROPCONTACT an2 ON an2.STATEWICID = d.STATEWICID2
      AND an2.MEASUREMENTDATE = (SELECT MAX(b.MEASUREMENTDATE) FROM ANTHROPCONTACT b WHERE b.STATEWICID = d.STATEWICID2)
 LEFT JOIN AGENCY a1 ON a1.AGENCYID = m1.AGENCYID;
 
--- V_PendingCertifications (a view in the product; a table here): Mapping/PendingCertificationListItemMapping.vb
-CREATE TABLE V_PendingCertifications (
-    STATEWICID varchar(8) NULL,
-    IncomepleteReason varchar(35) NULL,
-    CERTSTARTDATE datetime NULL,
-    AppointmentDate datetime NULL,
-    ServiceSiteName varchar(50) NULL,
-    ServiceSiteId varchar(3) NULL,
-    HOUSEHOLDID varchar(8) NULL,
-    HouseholdAddress varchar(50) NULL,
-    HouseholdState varchar(2) NULL,
-    HouseholdZip varchar(9) NULL,
-    HouseholdCity varchar(30) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    AgencyName varchar(50) NULL,
-    AgencyId varchar(3) NULL,
-    TelephoneNo varchar(13) NULL
-);
+-- V_PendingCertifications: Mapping/PendingCertificationListItemMapping.vb (055 ParticipantManager
+-- GetPendingCertificationListItems: P8 clinic Pending Certifications Report, by agency and clinics). In the product a view:
+-- each member whose certification is started and not finished (MEMBER.PENDINGCERTIFICATIONID, not found ineligible), its
+-- start, the member's (or her household's) next appointment from today, the household's mailing address and first
+-- telephone, the clinic and agency. IncomepleteReason has no source in the schema and stays empty.
+CREATE VIEW V_PendingCertifications AS
+SELECT m.STATEWICID AS STATEWICID, CAST(NULL AS varchar(35)) AS IncomepleteReason, c.CERTSTARTDATE AS CERTSTARTDATE,
+       (SELECT MIN(ap.APPOINTMENTDATE) FROM APPOINTMENT ap WHERE (ap.STATEWICID = m.STATEWICID OR (ap.STATEWICID IS NULL AND ap.HOUSEHOLDID = m.HOUSEHOLDID))
+        AND ap.APPOINTMENTDATE >= date('now', 'localtime')) AS AppointmentDate,
+       s.SERVICESITENAME AS ServiceSiteName, m.SERVICESITEID AS ServiceSiteId, m.HOUSEHOLDID AS HOUSEHOLDID,
+       h.MAILADDRESS AS HouseholdAddress, h.MAILSTATE AS HouseholdState, h.MAILZIP AS HouseholdZip, h.MAILCITY AS HouseholdCity,
+       m.FIRSTNAME AS FirstName, m.LASTNAME AS LastName, m.MIDDLEINITIAL AS MiddleInitial, a.NAME AS AgencyName,
+       m.AGENCYID AS AgencyId, h.TELEPHONE1 AS TelephoneNo
+FROM MEMBER m
+JOIN CERTCONTACT c ON c.CERTIFICATIONID = m.PENDINGCERTIFICATIONID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = m.AGENCYID AND s.SERVICESITEID = m.SERVICESITEID
+WHERE c.CERTINELIGIBLEDATE IS NULL;
 
 -- V_PENDING_TERMINATION_NOTICES: Mapping/PendingTerminationNoticeListItemMapping.vb (055 ParticipantManager
 -- GetPendingTerminationNoticeListItems: Generate Documents > Official Notifications, by clinic and date). A view: each
@@ -12519,6 +12530,23 @@ LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = p.HOUSEHOLDID
 LEFT JOIN SERVICESITE s ON s.AGENCYID = p.AGENCYID AND s.SERVICESITEID = p.SERVICESITEID
 LEFT JOIN APPOINTMENTRESOURCE r ON r.APPOINTMENTRESOURCEID = p.APPOINTMENTRESOURCEID
 LEFT JOIN APPOINTMENTTYPE t ON t.APPOINTMENTTYPEID = p.APPOINTMENTTYPEID;
+
+-- V_CLASS_ATTENDANCE (after the tables it reads): WIC/Calendar/Mapping/ClassAttendanceListItemMapping.vb (043 CalendarManager.GetClassAttendance: P8
+-- Class Attendance Report, 005 frmGenerateClassAttendance, by agency and class date). In the product a view: each
+-- enrollment in a group class (CLASSENROLLMENT, CLASSSCHEDULE) with its topic (CLASSTYPE), resource's name
+-- (APPOINTMENTRESOURCE), the member's name, whether the class was attended, and the agency's and clinic's names.
+CREATE VIEW V_CLASS_ATTENDANCE AS
+SELECT cs.AGENCYID AS AgencyId, a.NAME AS AgencyName, cs.SERVICESITEID AS ServiceSiteId, s.SERVICESITENAME AS ServiceSiteName,
+       cs.CLASSDATE AS ClassDate, cs.CLASSTIME AS ClassTime, cs.CLASSTYPEID AS ClassTypeId, ct.TOPIC AS Topic,
+       cs.APPOINTMENTRESOURCEID AS AppointmentResourceId, ar.NAME AS ResourceName, e.STATEWICID AS StateWicId,
+       IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.LASTNAME, '') AS MemberName, e.ENROLLMENTKEPT AS EnrollmentKept
+FROM CLASSENROLLMENT e
+JOIN CLASSSCHEDULE cs ON cs.CLASSSCHEDULEID = e.CLASSSCHEDULEID
+LEFT JOIN MEMBER m ON m.STATEWICID = e.STATEWICID
+LEFT JOIN CLASSTYPE ct ON ct.CLASSTYPEID = cs.CLASSTYPEID
+LEFT JOIN APPOINTMENTRESOURCE ar ON ar.APPOINTMENTRESOURCEID = cs.APPOINTMENTRESOURCEID
+LEFT JOIN AGENCY a ON a.AGENCYID = cs.AGENCYID
+LEFT JOIN SERVICESITE s ON s.AGENCYID = cs.AGENCYID AND s.SERVICESITEID = cs.SERVICESITEID;
 
 -- ======== MasterCalendar (018): the calendars it prints (after the tables they read)
 -- V_GROUPCLASS_CALENDAR: WIC/Calendar/Mapping/GroupClassCalendarListItemMapping.vb (018 frmPrintClinicClassCalendar
