@@ -53,7 +53,10 @@ Public Class NoShowAppointmentInvoker
             Dim NoShowAppointementList As WIC.Calendar.NoShowAppointmentListItems
             NoShowAppointementList = ServiceAgents.Instance.CalendarServicesAgent.GetNoshowAppointments(ReportDialogBase.AgencyIDs, Me.ToDate, Me.FromDate, ReportDialogBase.CurrentServiceSiteIDs)
 
-            Return ReportEngine.Object2DataSet(NoShowAppointementList)
+            ' The report's table (and its GrandTotalforClinics subreport's) is NoShowAppointment_ttx.
+            Dim data As DataSet = ReportEngine.Object2DataSet(NoShowAppointementList)
+            If data.Tables.Contains("NoShowAppointmentListItem") Then data.Tables("NoShowAppointmentListItem").TableName = "NoShowAppointment_ttx"
+            Return data
         Else
             ' Only dialogs derived from frmReportDialogBase carry the agency, clinic and date
             ' selections, so any other form is rejected.
