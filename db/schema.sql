@@ -4887,13 +4887,13 @@ CREATE TABLE V_FoodInstrumentItemIssuances (
     PRIMARY KEY (FOODINSTRUMENTID, DISTRIBUTIONITEMID)
 );
 
--- V_FOODINSTRUMENTPRINTS (a view in the product; a table here): Mapping/FoodInstrumentPrintListItemMapping.vb
-CREATE TABLE V_FOODINSTRUMENTPRINTS (
-    StatewicId varchar(8) NULL,
-    FirstUseDate datetime NULL,
-    LastUseDate datetime NULL,
-    FICount int NULL
-);
+-- V_FOODINSTRUMENTPRINTS: Mapping/FoodInstrumentPrintListItemMapping.vb (050 FoodInstrumentsManager.GetFoodInstrumentPrints:
+-- the benefits the folder's VOC document (011 frmVOCDocument) lists). A view: each benefit set of a member, its first and
+-- last use dates and the number of its food instruments.
+CREATE VIEW V_FOODINSTRUMENTPRINTS AS
+SELECT s.STATEWICID AS StatewicId, s.FIRSTUSEDATE AS FirstUseDate, s.LASTUSEDATE AS LastUseDate,
+       (SELECT COUNT(*) FROM FOODINSTRUMENT fi WHERE fi.FOODINSTRUMENTSETID = s.FOODINSTRUMENTSETID) AS FICount
+FROM FOODINSTRUMENTSET s;
 
 -- V_FOODINSTRUMENTS_IN_BATCH: Mapping/FoodInstrumentBatchListItemMapping.vb (050 FoodInstrumentsManager.GetFoodInstrumentsInBatch:
 -- the benefits 030 frmBatchIssueVoid voids and frmBatchIssueOptionsReprint reprints). A row per benefit a batch issued
@@ -6939,21 +6939,15 @@ CREATE TABLE VACCINE (
     PRIMARY KEY (VACCINEID)
 );
 
--- V_AddressLabels (a view in the product; a table here): Mapping/AddressLabelMapping.vb
-CREATE TABLE V_AddressLabels (
-    STATEWICID varchar(8) NULL,
-    HOUSEHOLDID varchar(255) NULL,
-    MailAddress varchar(50) NULL,
-    MailState varchar(2) NULL,
-    MailZip varchar(9) NULL,
-    MailCity varchar(30) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    WicStatus varchar(1) NULL,
-    ServiceSiteId varchar(3) NULL,
-    Telephone varchar(10) NULL
-);
+-- V_AddressLabels: Mapping/AddressLabelMapping.vb (055 ParticipantManager.GetAddressLabelsForMember/ForHousehold: the
+-- address labels of benefit issuance (009 CheckProcess.GenerateAddressLabels) and of the on-site group (030
+-- frmOnSiteGroup)). A view: each member by her own name with her household's mailing address and first telephone.
+CREATE VIEW V_AddressLabels AS
+SELECT m.STATEWICID, m.HOUSEHOLDID, h.MAILADDRESS AS MailAddress, h.MAILSTATE AS MailState, h.MAILZIP AS MailZip,
+       h.MAILCITY AS MailCity, m.FIRSTNAME AS FirstName, m.LASTNAME AS LastName, m.MIDDLEINITIAL AS MiddleInitial,
+       m.WICSTATUS AS WicStatus, m.SERVICESITEID AS ServiceSiteId, h.TELEPHONE1 AS Telephone
+FROM MEMBER m
+JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID;
 
 -- V_AGENCYPROGRAM_LOCATION: Mapping/AgencyProgramLocationListItemMapping.vb (the agency programs a clinic program of
 -- Programs may link to, by agency). In the product a view: each agency program with each agency it is offered in.
@@ -7174,12 +7168,15 @@ CREATE TABLE V_ENROLLEES (
     COUNT int NULL
 );
 
--- V_GETRISKFACTORLISTITEMS (a view in the product; a table here): Mapping/Mappings.2.vb
-CREATE TABLE V_GETRISKFACTORLISTITEMS (
-    RISKFACTORID varchar(255) NULL,
-    DESCRIPTION varchar(255) NULL,
-    CERTIFICATIONID int NULL
-);
+-- V_GETRISKFACTORLISTITEMS: Mapping/Mappings.2.vb (055 ParticipantManager.GetCertRiskFactorsListItems: the folder's
+-- risk-factor tab (062 ctlRiskFactors), the VOC document). A view: each risk factor of a certification (RISKFACTOR)
+-- with its description, from the reference row of the risk factor's WIC category where there is one.
+CREATE VIEW V_GETRISKFACTORLISTITEMS AS
+SELECT r.RISKFACTORID,
+       (SELECT COALESCE(MAX(CASE WHEN rr.WICSTATUS = r.WICSTATUS THEN rr.DESCRIPTION END), MAX(rr.DESCRIPTION))
+        FROM RISKFACTORREFERENCE rr WHERE rr.RISKFACTORID = r.RISKFACTORID) AS DESCRIPTION,
+       r.CERTIFICATIONID
+FROM RISKFACTOR r;
 
 -- V_HouseholdAddressLabels: Mapping/HouseholdAddressLabelMapping.vb (055 ParticipantManager.GetHouseholdAddressLabels:
 -- System Outputs > Labels, by clinic and WIC category). A view: each member with her household's mailing address and
@@ -7249,33 +7246,25 @@ CREATE TABLE V_INELIGIBILITY (
     SQLText varchar(747) NULL
 );
 
--- V_INELIGIBILITYNOTICE (a view in the product; a table here): Mapping/IneligibilityNoticeMapping.vb
-CREATE TABLE V_INELIGIBILITYNOTICE (
-    ADDRESS varchar(50) NULL,
-    AGENCYCITY varchar(30) NULL,
-    AGENCYSTATE varchar(30) NULL,
-    AGENCYNAME varchar(50) NULL,
-    AGENCYTELEPHONE varchar(20) NULL,
-    AGENCYZIPCODE varchar(9) NULL,
-    FAIRHEARINGOFFICERNAME varchar(50) NULL,
-    FIRSTNAME varchar(25) NULL,
-    GENDER varchar(1) NULL,
-    HOUSEHOLDSIZE int NULL,
-    YEARLYAMOUNT decimal(18,2) NULL,
-    CERTINELIGIBLEDATE datetime NULL,
-    CERTINELIGIBLERESON varchar(135) NULL,
-    LASTNAME varchar(20) NULL,
-    MAILADDRESS varchar(50) NULL,
-    MAILCITY varchar(30) NULL,
-    MAILSTATE varchar(2) NULL,
-    MAILZIP varchar(10) NULL,
-    MIDDLEINITIAL varchar(1) NULL,
-    PROOFOFINCOME varchar(3) NULL,
-    RACEETHNICITY varchar(200) NULL,
-    STATEWICID varchar(8) NULL,
-    TELEPHONE varchar(12) NULL,
-    SERVICESITEID varchar(3) NULL
-);
+-- V_INELIGIBILITYNOTICE: Mapping/IneligibilityNoticeMapping.vb (055 ParticipantManager.GetIneligibilityNotices: the
+-- notice the guided script's Mark Applicant Ineligible (045 frmMarkApplicantIneligible) prints). A view: as
+-- V_QUEUEDINELIGIBILITYNOTICE, for every member, queued or not.
+CREATE VIEW V_INELIGIBILITYNOTICE AS
+SELECT a.ADDRESS AS ADDRESS, a.CITY AS AGENCYCITY, a.STATECD AS AGENCYSTATE, a.NAME AS AGENCYNAME,
+       a.TELEPHONE AS AGENCYTELEPHONE, a.ZIPCODE AS AGENCYZIPCODE, a.FAIRHEARINGOFFICERNAME AS FAIRHEARINGOFFICERNAME,
+       m.FIRSTNAME AS FIRSTNAME, m.GENDER AS GENDER, h.HOUSEHOLDSIZE AS HOUSEHOLDSIZE, ic.ANNUALAMOUNT AS YEARLYAMOUNT,
+       c.CERTINELIGIBLEDATE AS CERTINELIGIBLEDATE, d.DESCRIPTION AS CERTINELIGIBLERESON, m.LASTNAME AS LASTNAME,
+       h.MAILADDRESS AS MAILADDRESS, h.MAILCITY AS MAILCITY, h.MAILSTATE AS MAILSTATE, h.MAILZIP AS MAILZIP,
+       m.MIDDLEINITIAL AS MIDDLEINITIAL, CAST(NULL AS varchar(3)) AS PROOFOFINCOME, m.RACEETHNICITY AS RACEETHNICITY,
+       m.STATEWICID AS STATEWICID, h.TELEPHONE1 AS TELEPHONE, m.SERVICESITEID AS SERVICESITEID
+FROM MEMBER m
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+LEFT JOIN CERTCONTACT c ON c.CERTIFICATIONID = (SELECT MAX(c2.CERTIFICATIONID) FROM CERTCONTACT c2
+                                               WHERE c2.STATEWICID = m.STATEWICID AND c2.CERTINELIGIBLEDATE IS NOT NULL)
+LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'RSNINELIG' AND d.EXTERNALID = c.CERTINELIGIBLEREASON
+LEFT JOIN INCOMECONTACT ic ON ic.STATEWICID = m.STATEWICID
+      AND ic.SCREENDATE = (SELECT MAX(i2.SCREENDATE) FROM INCOMECONTACT i2 WHERE i2.STATEWICID = m.STATEWICID);
 
 -- v_BatchIssueDetails: 050 FoodInstrumentsManager.GetBatchIssueHistoryDetail (030 frmBatchIssueHistoryDetail, the Batch
 -- Details of the Batch Issue History). A row per benefit the batch issued: its set's member, dates, serial number, void
@@ -7332,31 +7321,25 @@ CREATE TABLE V_MIDCERTIFICATION_ASSESSMENT_REPORT (
     MidCertCompletedDate datetime NULL
 );
 
--- V_NON_PARTICIPATION_REMINDER_NOTICES (a view in the product; a table here): Mapping/NonParticipationRemainderNoticeListItemMapping.vb
-CREATE TABLE V_NON_PARTICIPATION_REMINDER_NOTICES (
-    CertTermDate datetime NULL,
-    CategoricalineligibilityDate datetime NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    AgencyAddress varchar(50) NULL,
-    AgencyCity varchar(30) NULL,
-    AgencyState varchar(2) NULL,
-    AgencyZip varchar(9) NULL,
-    AgencyTelephone varchar(10) NULL,
-    LanguagePreference varchar(2) NULL,
-    HouseholdId varchar(8) NULL,
-    HouseholdAddress varchar(50) NULL,
-    HouseholdState varchar(2) NULL,
-    HouseholdZip varchar(9) NULL,
-    HouseholdCity varchar(30) NULL,
-    FirstName varchar(20) NULL,
-    LastName varchar(25) NULL,
-    MiddleInitial varchar(1) NULL,
-    STATEWICID varchar(8) NULL,
-    SERVICESITEID varchar(3) NULL,
-    SERVICESITENAME varchar(50) NULL,
-    CERTTERMREASON varchar(1) NULL
-);
+-- V_NON_PARTICIPATION_REMINDER_NOTICES: Mapping/NonParticipationRemainderNoticeListItemMapping.vb (055
+-- ParticipantManager.GetNonParticipationRemainderNoticeListItems: System Outputs > Documents > Non-participation
+-- Reminder Notices (062 frmGenerateDocuments), letters and labels). A view: each terminated certification with its
+-- member's name and categorical ineligibility date, the household's mailing address and language preference, the
+-- member's agency and clinic.
+CREATE VIEW V_NON_PARTICIPATION_REMINDER_NOTICES AS
+SELECT c.CERTTERMDATE AS CertTermDate, m.CATEGORICALINELIGIBILITYDATE AS CategoricalineligibilityDate,
+       m.AGENCYID AS AgencyId, a.NAME AS AgencyName, a.ADDRESS AS AgencyAddress, a.CITY AS AgencyCity,
+       a.STATECD AS AgencyState, a.ZIPCODE AS AgencyZip, a.TELEPHONE AS AgencyTelephone,
+       h.LANGUAGEPREFERENCE AS LanguagePreference, m.HOUSEHOLDID AS HouseholdId, h.MAILADDRESS AS HouseholdAddress,
+       h.MAILSTATE AS HouseholdState, h.MAILZIP AS HouseholdZip, h.MAILCITY AS HouseholdCity, m.FIRSTNAME AS FirstName,
+       m.LASTNAME AS LastName, m.MIDDLEINITIAL AS MiddleInitial, m.STATEWICID AS STATEWICID,
+       m.SERVICESITEID AS SERVICESITEID, ss.SERVICESITENAME AS SERVICESITENAME, c.CERTTERMREASON AS CERTTERMREASON
+FROM CERTCONTACT c
+JOIN MEMBER m ON m.STATEWICID = c.STATEWICID
+LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
+LEFT JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
+LEFT JOIN SERVICESITE ss ON ss.AGENCYID = m.AGENCYID AND ss.SERVICESITEID = m.SERVICESITEID
+WHERE c.CERTTERMDATE IS NOT NULL;
 
 -- V_PARTICIPANTINSURANCES (a view in the product; a table here): Mapping/participantinsurancelistitemmapping.vb
 CREATE TABLE V_PARTICIPANTINSURANCES (

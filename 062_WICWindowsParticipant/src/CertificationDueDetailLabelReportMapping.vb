@@ -8,7 +8,7 @@ Public Class CertificationDueDetailLabelReportMapping
     Inherits TTXTableMapping
 
     Public Sub New()
-        MyBase.New("CertDueDetailLabel", "CertificationDueDetailLabelListItem")
+        MyBase.New("CertDueDetailLabel", "CertificationDueDetailLabelItem")
 
         'Define the schema
         Dim fields(7) As TTXFieldMapping
