@@ -355,8 +355,9 @@ Partial Public Class CheckProcess
                 Dim ppdPrintPreviewDialog As New PrintPreviewDialog()
                 ppdPrintPreviewDialog.Document = checkDocument
                 ' This hides the first toolstrip button, the Print button, so preview cannot send
-                ' checks to the printer. It depends on the dialog's control and item order.
-                DirectCast(DirectCast(ppdPrintPreviewDialog.Controls(1), ToolStrip).Items(0), ToolStripButton).Visible = False
+                ' checks to the printer. It depends on the dialog's control and item order (Mono's
+                ' dialog holds its buttons in a ToolBar, its first control).
+                If TypeOf ppdPrintPreviewDialog.Controls(0) Is ToolBar Then DirectCast(ppdPrintPreviewDialog.Controls(0), ToolBar).Buttons(0).Visible = False Else DirectCast(DirectCast(ppdPrintPreviewDialog.Controls(1), ToolStrip).Items(0), ToolStripButton).Visible = False
                 ppdPrintPreviewDialog.StartPosition = FormStartPosition.CenterScreen
                 ppdPrintPreviewDialog.Text = "Print Preview"
                 ppdPrintPreviewDialog.ShowDialog()

@@ -5,7 +5,7 @@
 ' SCOPE_IDENTITY/@@IDENTITY, a decimal column's or variable's division (as decimals), table hints, INSERT without INTO, #temp tables (SQLite TEMP tables of the session,
 ' SELECT ... INTO #t made CREATE TEMP TABLE "#t" AS SELECT ...), table variables (DECLARE @t TABLE (...): a TEMP table
 ' "@t" of the session, as a #temp table), and, in CREATE TABLE, the filegroup (ON [PRIMARY]) and an IDENTITY column (made the table's rowid, so SQLite
-' numbers the rows). CastColumns names the result columns a query gives as CAST(... AS bit/decimal/numeric) / CONVERT(bit, ...).
+' numbers the rows); a table with char(n)/varchar(n) columns gets triggers that drop, as SQL Server does, the trailing blanks that do not fit. CastColumns names the result columns a query gives as CAST(... AS bit/decimal/numeric) / CONVERT(bit, ...).
 
 Friend Enum TK
     Space
@@ -431,6 +431,8 @@ Friend Module TSql
         Dim depth As Integer = 0
         Dim isCreateTable As Boolean = FirstWord(L) = "CREATE" AndAlso FirstWord(L, 1) = "TABLE"
         Dim seqRow As String = Nothing
+        ' a CREATE TABLE's char(n)/varchar(n) columns, each with its size, and the expressions that store them as SQL Server does
+        Dim fitWhen As New List(Of String), fitSet As New List(Of String)
         Dim i As Integer = 0
         While i < L.Count
             Dim t As Tok = L(i)
@@ -633,6 +635,11 @@ Friend Module TSql
                             If nt IsNot Nothing AndAlso nt.Kind = TK.LParen Then after = MatchParen(L, nx)
                             Dim nn As Integer = NextSig(L, after)
                             If Not (nn < L.Count AndAlso L(nn).Isw("COLLATE")) Then L.Insert(after + 1, New Tok(TK.Space, " COLLATE NOCASE"))
+                            If after > i AndAlso L(NextSig(L, nx)).Kind = TK.Num AndAlso {"CHAR", "VARCHAR", "NCHAR", "NVARCHAR"}.Contains(u) Then
+                                Dim c As String = """" & L(pv).Name.Replace("""", """""") & """", n As String = L(NextSig(L, nx)).Text
+                                fitWhen.Add("length(NEW." & c & ") > " & n)
+                                fitSet.Add(c & " = CASE WHEN length(rtrim(" & c & ")) <= " & n & " THEN substr(" & c & ", 1, " & n & ") ELSE " & c & " END")
+                            End If
                         End If
                     End If
             End Select
@@ -644,6 +651,16 @@ Friend Module TSql
         DatePlus(L, ctx)
         Concatenation(L, ctx)
         NumberComparison(L, ctx)
+        If fitSet.Count > 0 Then
+            ' SQL Server drops the trailing blanks of a text that do not fit its char(n)/varchar(n) column ('1 ' into
+            ' varchar(1) is stored '1'; other text too long stays whole here): a trigger after each insert and update does so.
+            Dim tk As Integer = L.FindIndex(Function(x) x.Isw("TABLE"))
+            Dim tn As String = L(NextSig(L, tk)).Text, temp As String = If(L.Take(tk).Any(Function(x) x.Text.Trim().ToUpperInvariant() = "TEMP"), "TEMP ", "")
+            For Each ev In {"INSERT", "UPDATE"}
+                seqRow &= "; CREATE " & temp & "TRIGGER """ & L(NextSig(L, tk)).Name.Replace("""", """""") & "_fit_" & ev & """ AFTER " & ev & " ON " & tn &
+                    " WHEN " & String.Join(" OR ", fitWhen) & " BEGIN UPDATE " & tn & " SET " & String.Join(", ", fitSet) & " WHERE rowid = NEW.rowid; END"
+            Next
+        End If
         Return Join(L) & seqRow
     End Function
 
