@@ -672,7 +672,8 @@ Namespace Infragistics.Win.UltraWinSchedule
             Get
                 If mTyped IsNot Nothing Then
                     If mTyped.Trim() = "" Then Return DBNull.Value
-                    If Microsoft.VisualBasic.IsDate(mTyped) Then Return CDate(mTyped).Date
+                    Dim typed As DateTime
+                    If TypedDate(mTyped, typed) Then Return typed.Date
                 End If
                 If mIsNull Then Return If(mOutside.HasValue, CObj(mOutside.Value), DBNull.Value)
                 ' A date picked or typed is the day alone, unless the format shows the time.
@@ -770,14 +771,24 @@ Namespace Infragistics.Win.UltraWinSchedule
             If mTyped Is Nothing Then Return
             Dim t As String = mTyped
             mTyped = Nothing
+            Dim typed As DateTime
             If t.Trim() = "" Then
                 Value = DBNull.Value
-            ElseIf Microsoft.VisualBasic.IsDate(t) Then
-                Value = CDate(t)
+            ElseIf TypedDate(t, typed) Then
+                Value = typed
             Else
                 ShowFormat()
             End If
         End Sub
+
+        ''' <summary>A date typed with its separators, or as the digits alone that the box's date mask takes in turn ("03151990" is 03/15/1990).</summary>
+        Private Function TypedDate(ByVal t As String, ByRef d As DateTime) As Boolean
+            If Microsoft.VisualBasic.IsDate(t) Then
+                d = CDate(t)
+                Return True
+            End If
+            Return DateTime.TryParseExact(t.Trim(), mFormat.Replace("/", "").Replace("-", "").Replace(".", ""), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d)
+        End Function
 
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
             TakeTyped()
