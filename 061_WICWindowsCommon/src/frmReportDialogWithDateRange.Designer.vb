@@ -105,7 +105,7 @@ Partial Class frmReportDialogWithDateRange
         '
         'frmReportDialogWithDateRange
         '
-        Me.ClientSize = New System.Drawing.Size(408, 256)
+        Me.ClientSize = New System.Drawing.Size(408, 368)
         Me.Controls.Add(Me.grpDateRange)
         Me.Controls.Add(Me.CtlAvailableClinics)
         Me.Name = "frmReportDialogWithDateRange"

@@ -29,6 +29,19 @@ Public Class UnseenControlsTests
         End Using
     End Sub
 
+    ''' <summary>P8 Client Summary by Service Type, Referrals (061 frmReportDialogWithDateRange with its clinic list shown, as
+    ''' the invokers open it): the clinic list and date range end above the report destination and OK (at 256 high they covered them).</summary>
+    <Fact>
+    Public Sub TheDateRangeDialogsClinicListLeavesDestinationAndOkUncovered()
+        Using dialog As New WIC.Windows.Common.frmReportDialogWithDateRange()
+            dialog.ShowAvailableClinics = True
+            dialog.PerformLayout()
+
+            Assert.True(dialog.grpDateRange.Bottom <= dialog.CtlReportDestination.Top AndAlso dialog.CtlAvailableClinics.Bottom <= dialog.CtlReportDestination.Top)
+            Assert.True(dialog.pnlOKCancel.Top + dialog.btnOK.Bottom <= dialog.ClientSize.Height)
+        End Using
+    End Sub
+
     ''' <summary>VF2 monitoring visit > Add Activity > Fine (064 frmFine): its three captions are each taller than a line of
     ''' their font (Mono draws no line taller than its label; at 13 pixels none showed).</summary>
     <Fact>
