@@ -412,9 +412,8 @@ Partial Public Class ctlDemographics
             primaryAgencyId = Me.cboPrimaryAgency.SelectedValue
 
             ' if list changed or primary agency selected then update
-            If (IsListboxChanged(colSelectedVendorAgencies, lstSharedAgencies.SelectedIndices) _
-                                Or cboPrimaryAgency.SelectedIndex > -1) AndAlso _
-                                lstSharedAgencies.SelectedIndices.Count > 0 Then
+            If IsListboxChanged(colSelectedVendorAgencies, lstSharedAgencies.SelectedIndices) _
+                                Or cboPrimaryAgency.SelectedIndex > -1 Then
 
                 primaryAgencyId = Me.cboPrimaryAgency.SelectedValue
 
