@@ -148,4 +148,22 @@ Public Class VendorFolderJobTests
         Assert.Equal("30", occurrences.dtViolationAlert(1).SecondOCCURRENCEDISQLENGTH)
     End Sub
 
+    ''' <summary>VF1: a primary agency picked alone on Demographics page 3 (no other agency shared) goes into the vendor's agencies.</summary>
+    <Fact>
+    Public Sub APrimaryAgencyPickedAloneIsAmongTheVendorsAgencies()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("103"), GetType(VendorInfo)), VendorInfo)
+        Using host As New DRALENIA.BPDS.Windows.Forms.Form, demographics As New VendorFolder.ctlDemographics With {.VendorInfo = info}
+            host.Controls.Add(demographics)
+            host.Show()
+            demographics.Initialize()
+            Dim tabs = CType(host.Controls.Find("utcDemographics", True).Single(), Infragistics.Win.UltraWinTabControl.UltraTabControl)
+            tabs.SelectedTab = CType(host.Controls.Find("utpPage3", True).Single(), Infragistics.Win.UltraWinTabControl.UltraTabPageControl).Tab
+            CType(host.Controls.Find("cboPrimaryAgency", True).Single(), System.Windows.Forms.ComboBox).SelectedValue = "010"
+            demographics.GetPageThreeControlValues()
+        End Using
+        Assert.Equal("010", info.VendorAgencies.Cast(Of VendorAgency)().Single(Function(a) a.IsPrimaryAgency).AgencyId)
+    End Sub
+
 End Class
