@@ -127,7 +127,7 @@ Public Class frmGenerateClassAttendance
                 End If
                 ' A reversed range is reported against the From control.
                 If CDate(uccTo.Value) < CDate(uccFrom.Value) Then
-                    mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Exception, resourceManager.GetString(10269), "", CStr(uccFrom.Tag))
+                    mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Exception, resourceManager.GetString(10269).Replace("{Control Label}", "the From date"), "", CStr(uccFrom.Tag))
                 End If
             End If
         Catch ex As Exception
