@@ -270,8 +270,8 @@ Public Class frmOnSiteGroup
             End If
 
             ' The sheet maximum is looked up only when notifications and labels are both on and a
-            ' printer past the first list entry is chosen.
-            If PendingTerminationCheckBox.Checked And (CtlAddressLabels.chkGenerateLabelsFirst.Checked = True And CtlAddressLabels.cboLabelPrinters.SelectedIndex > 0) Then
+            ' printer is chosen.
+            If PendingTerminationCheckBox.Checked And (CtlAddressLabels.chkGenerateLabelsFirst.Checked = True And CtlAddressLabels.cboLabelPrinters.SelectedIndex <> -1) Then
 
                 strLabelType = CtlAddressLabels.LabelType
             End If
