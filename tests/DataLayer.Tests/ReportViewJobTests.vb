@@ -65,6 +65,27 @@ Public Class ReportViewJobTests
         Assert.Equal({"Mia Lee:Healthy eating:Nutritionist:Central Clinic:Y", "Zoe Lee:Healthy eating:Nutritionist:Central Clinic:N"}, items.Select(Function(i) i.MemberName & ":" & i.Topic & ":" & i.ResourceName & ":" & i.Clinicname & ":" & i.EnrollmentKept))
     End Sub
 
+    ''' <summary>P8 Class Attendance Report, a To date before the From date: the message names the From date (w65g's walk: "...
+    ''' cannot be earlier than {Control Label}.").</summary>
+    <Fact>
+    Public Sub ClassAttendanceToBeforeFromIsToldAgainstTheFromDate()
+        Dim shown As New List(Of String)
+        Using answer As New System.Windows.Forms.Timer With {.Interval = 100}, dialog As New WIC.Windows.Calendar.frmGenerateClassAttendance()
+            AddHandler answer.Tick, Sub()
+                                        For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToList()
+                                            shown.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)))
+                                            box.DialogResult = System.Windows.Forms.DialogResult.OK
+                                        Next
+                                    End Sub
+            answer.Start()
+            dialog.Show()
+            CallByName(dialog.Controls.Find("uccFrom", True)(0), "Value", CallType.Let, Today)
+            CallByName(dialog.Controls.Find("uccTo", True)(0), "Value", CallType.Let, Today.AddDays(-16))
+            CType(dialog.Controls.Find("btnOK", True)(0), System.Windows.Forms.Button).PerformClick()
+        End Using
+        Assert.Equal("The To date cannot be earlier than the From date.", Assert.Single(shown).Trim())
+    End Sub
+
     <Fact>
     Public Sub NoShowCountsTheDaysAppointmentsKeptAndMissedByTheHour()
         Dim day As Date = Today.AddDays(-15)

@@ -40,4 +40,24 @@ Public Class ParticipantListTests
         Assert.Empty(run.Windows)
     End Sub
 
+    ''' <summary>P5 Work with On-site Group: labels first with an official notification, on the first (here the only) label
+    ''' printer, Avery4013 from position 1, are not refused as past the sheet (w65g's walk: "must be between 1 and 0").</summary>
+    <Fact>
+    Public Sub OnSiteGroupLabelsOnTheFirstPrinterFromPositionOneAreNotRefused()
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Using form As New ParticipantList.frmOnSiteGroup()
+            CType(form.Controls.Find("PendingTerminationCheckBox", True)(0), System.Windows.Forms.CheckBox).Checked = True
+            With CType(form.Controls.Find("CtlAddressLabels", True)(0), WIC.Windows.Common.ctlAddressLabels)
+                .chkGenerateLabelsFirst.Checked = True
+                .cboLabelPrinters.BindingContext = New System.Windows.Forms.BindingContext : .cboLabelPrinters.DataSource = {"WIC_Printer"} : .cboLabelPrinters.SelectedIndex = 0
+                .cboLabelType.BindingContext = New System.Windows.Forms.BindingContext : .cboLabelType.DataSource = {"Avery4013"} : .cboLabelType.SelectedIndex = 0
+                .txtStartingLabelPosition.Text = "1"
+            End With
+            ' Verify throws for the rules broken (no member is included here); the label position is not among them.
+            Assert.Throws(Of Reflection.TargetInvocationException)(Sub() GetType(ParticipantList.frmOnSiteGroup).GetMethod("Verify", flags).Invoke(form, Nothing))
+            Dim rules = System.Linq.Enumerable.Cast(Of Object)(CType(GetType(ParticipantList.frmOnSiteGroup).GetField("mBrokenRules", flags).GetValue(form), Collections.IEnumerable))
+            Assert.DoesNotContain(rules, Function(r) CStr(CallByName(r, "Message", CallType.Get)).Contains("starting label position"))
+        End Using
+    End Sub
+
 End Class
