@@ -478,7 +478,7 @@ Public Class frmOnSiteGroup
                             If startPosition > 1 Then
                                 startPosition = startPosition - 1
                             Else
-                                startPosition = startPosition
+                                startPosition = 0
                             End If
 
                             For i As Integer = 0 To startPosition - 1
