@@ -429,7 +429,7 @@ Partial Public Class ctlDemographics
 		'cboOwner
 		'
 		Me.cboOwner.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.cboOwner.ItemHeight = 13
+		Me.cboOwner.ItemHeight = 14
 		Me.cboOwner.Location = New System.Drawing.Point(16, 16)
 		Me.cboOwner.Name = "cboOwner"
 		Me.cboOwner.Size = New System.Drawing.Size(280, 21)
@@ -853,7 +853,7 @@ Partial Public Class ctlDemographics
 		'cbAPLType
 		'
 		Me.cbAPLType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.cbAPLType.ItemHeight = 13
+		Me.cbAPLType.ItemHeight = 14
 		Me.cbAPLType.Location = New System.Drawing.Point(160, 220)
 		Me.cbAPLType.Name = "cbAPLType"
 		Me.cbAPLType.Size = New System.Drawing.Size(320, 21)
@@ -991,7 +991,7 @@ Partial Public Class ctlDemographics
 		'cboPrimaryAgency
 		'
 		Me.cboPrimaryAgency.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.cboPrimaryAgency.ItemHeight = 13
+		Me.cboPrimaryAgency.ItemHeight = 14
 		Me.cboPrimaryAgency.Location = New System.Drawing.Point(160, 274)
 		Me.cboPrimaryAgency.Name = "cboPrimaryAgency"
 		Me.cboPrimaryAgency.Size = New System.Drawing.Size(320, 21)
@@ -1001,7 +1001,7 @@ Partial Public Class ctlDemographics
 		'cboStaffMembersAssigned
 		'
 		Me.cboStaffMembersAssigned.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.cboStaffMembersAssigned.ItemHeight = 13
+		Me.cboStaffMembersAssigned.ItemHeight = 14
 		Me.cboStaffMembersAssigned.Location = New System.Drawing.Point(160, 247)
 		Me.cboStaffMembersAssigned.Name = "cboStaffMembersAssigned"
 		Me.cboStaffMembersAssigned.Size = New System.Drawing.Size(320, 21)
@@ -1011,7 +1011,7 @@ Partial Public Class ctlDemographics
 		'cboPeerGroup
 		'
 		Me.cboPeerGroup.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.cboPeerGroup.ItemHeight = 13
+		Me.cboPeerGroup.ItemHeight = 14
 		Me.cboPeerGroup.Location = New System.Drawing.Point(160, 193)
 		Me.cboPeerGroup.Name = "cboPeerGroup"
 		Me.cboPeerGroup.Size = New System.Drawing.Size(320, 21)
@@ -1046,7 +1046,7 @@ Partial Public Class ctlDemographics
 		'cboFormulaWholesaler
 		'
 		Me.cboFormulaWholesaler.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.cboFormulaWholesaler.ItemHeight = 13
+		Me.cboFormulaWholesaler.ItemHeight = 14
 		Me.cboFormulaWholesaler.Location = New System.Drawing.Point(8, 17)
 		Me.cboFormulaWholesaler.Name = "cboFormulaWholesaler"
 		Me.cboFormulaWholesaler.Size = New System.Drawing.Size(320, 21)
@@ -1091,7 +1091,7 @@ Partial Public Class ctlDemographics
 		'cboMilkWholesaler
 		'
 		Me.cboMilkWholesaler.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.cboMilkWholesaler.ItemHeight = 13
+		Me.cboMilkWholesaler.ItemHeight = 14
 		Me.cboMilkWholesaler.Location = New System.Drawing.Point(8, 16)
 		Me.cboMilkWholesaler.Name = "cboMilkWholesaler"
 		Me.cboMilkWholesaler.Size = New System.Drawing.Size(320, 21)
@@ -1126,7 +1126,7 @@ Partial Public Class ctlDemographics
 		'cboGroceryWholesaler
 		'
 		Me.cboGroceryWholesaler.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.cboGroceryWholesaler.ItemHeight = 13
+		Me.cboGroceryWholesaler.ItemHeight = 14
 		Me.cboGroceryWholesaler.Location = New System.Drawing.Point(8, 15)
 		Me.cboGroceryWholesaler.Name = "cboGroceryWholesaler"
 		Me.cboGroceryWholesaler.Size = New System.Drawing.Size(320, 21)

@@ -91,7 +91,7 @@ Partial Class ctlAddressManager
         'cboCounty
         '
         Me.cboCounty.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboCounty.ItemHeight = 13
+        Me.cboCounty.ItemHeight = 14
         Me.cboCounty.Location = New System.Drawing.Point(3, 3)
         Me.cboCounty.Name = "cboCounty"
         Me.cboCounty.Size = New System.Drawing.Size(200, 21)
@@ -102,7 +102,7 @@ Partial Class ctlAddressManager
         'cboState
         '
         Me.cboState.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboState.ItemHeight = 13
+        Me.cboState.ItemHeight = 14
         Me.cboState.Location = New System.Drawing.Point(82, 0)
         Me.cboState.Name = "cboState"
         Me.cboState.Size = New System.Drawing.Size(48, 21)
@@ -132,7 +132,7 @@ Partial Class ctlAddressManager
         'cboCity
         '
         Me.cboCity.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboCity.ItemHeight = 13
+        Me.cboCity.ItemHeight = 14
         Me.cboCity.Location = New System.Drawing.Point(3, 3)
         Me.cboCity.Name = "cboCity"
         Me.cboCity.Size = New System.Drawing.Size(200, 21)

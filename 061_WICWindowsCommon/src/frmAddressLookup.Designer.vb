@@ -160,7 +160,7 @@ Partial Class frmAddressLookup
         'cboState
         '
         Me.cboState.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboState.ItemHeight = 13
+        Me.cboState.ItemHeight = 14
         Me.cboState.Location = New System.Drawing.Point(281, 67)
         Me.cboState.Name = "cboState"
         Me.cboState.Size = New System.Drawing.Size(65, 21)

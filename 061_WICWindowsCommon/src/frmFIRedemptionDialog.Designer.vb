@@ -87,7 +87,7 @@ Partial Class frmFIRedemptionDialog
         '
         Me.cboPriority.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboPriority.Enabled = False
-        Me.cboPriority.ItemHeight = 13
+        Me.cboPriority.ItemHeight = 14
         Me.cboPriority.Location = New System.Drawing.Point(334, 68)
         Me.cboPriority.Name = "cboPriority"
         Me.cboPriority.Size = New System.Drawing.Size(60, 21)
@@ -106,7 +106,7 @@ Partial Class frmFIRedemptionDialog
         'cboWICStatus
         '
         Me.cboWICStatus.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboWICStatus.ItemHeight = 13
+        Me.cboWICStatus.ItemHeight = 14
         Me.cboWICStatus.Location = New System.Drawing.Point(78, 72)
         Me.cboWICStatus.Name = "cboWICStatus"
         Me.cboWICStatus.Size = New System.Drawing.Size(128, 21)
@@ -126,7 +126,7 @@ Partial Class frmFIRedemptionDialog
         '
         Me.cboClinic.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboClinic.Enabled = False
-        Me.cboClinic.ItemHeight = 13
+        Me.cboClinic.ItemHeight = 14
         Me.cboClinic.Location = New System.Drawing.Point(78, 44)
         Me.cboClinic.Name = "cboClinic"
         Me.cboClinic.Size = New System.Drawing.Size(316, 21)

@@ -73,7 +73,7 @@ Partial Class frmFormulaUsage
         'cboFormula
         '
         Me.cboFormula.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboFormula.ItemHeight = 13
+        Me.cboFormula.ItemHeight = 14
         Me.cboFormula.Location = New System.Drawing.Point(92, 104)
         Me.cboFormula.Name = "cboFormula"
         Me.cboFormula.Size = New System.Drawing.Size(320, 21)
@@ -103,7 +103,7 @@ Partial Class frmFormulaUsage
         'cboWICStatus
         '
         Me.cboWICStatus.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboWICStatus.ItemHeight = 13
+        Me.cboWICStatus.ItemHeight = 14
         Me.cboWICStatus.Location = New System.Drawing.Point(92, 76)
         Me.cboWICStatus.Name = "cboWICStatus"
         Me.cboWICStatus.Size = New System.Drawing.Size(320, 21)
@@ -122,7 +122,7 @@ Partial Class frmFormulaUsage
         'cboServiceSite
         '
         Me.cboServiceSite.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboServiceSite.ItemHeight = 13
+        Me.cboServiceSite.ItemHeight = 14
         Me.cboServiceSite.Location = New System.Drawing.Point(92, 48)
         Me.cboServiceSite.Name = "cboServiceSite"
         Me.cboServiceSite.Size = New System.Drawing.Size(320, 21)
@@ -141,7 +141,7 @@ Partial Class frmFormulaUsage
         'cboLocalAgency
         '
         Me.cboLocalAgency.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboLocalAgency.ItemHeight = 13
+        Me.cboLocalAgency.ItemHeight = 14
         Me.cboLocalAgency.Location = New System.Drawing.Point(92, 16)
         Me.cboLocalAgency.Name = "cboLocalAgency"
         Me.cboLocalAgency.Size = New System.Drawing.Size(320, 21)
@@ -160,7 +160,7 @@ Partial Class frmFormulaUsage
         'cboMonth
         '
         Me.cboMonth.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboMonth.ItemHeight = 13
+        Me.cboMonth.ItemHeight = 14
         Me.cboMonth.Location = New System.Drawing.Point(93, 173)
         Me.cboMonth.Name = "cboMonth"
         Me.cboMonth.Size = New System.Drawing.Size(85, 21)

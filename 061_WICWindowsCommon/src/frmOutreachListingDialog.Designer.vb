@@ -43,7 +43,7 @@ Partial Class frmOutreachListingDialog
         'cboCounty
         '
         Me.cboCounty.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboCounty.ItemHeight = 13
+        Me.cboCounty.ItemHeight = 14
         Me.cboCounty.Location = New System.Drawing.Point(80, 24)
         Me.cboCounty.Name = "cboCounty"
         Me.cboCounty.Size = New System.Drawing.Size(320, 21)

@@ -182,7 +182,7 @@
         'cboAgency
         '
         Me.cboAgency.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboAgency.ItemHeight = 13
+        Me.cboAgency.ItemHeight = 14
         Me.cboAgency.Location = New System.Drawing.Point(72, 88)
         Me.cboAgency.Name = "cboAgency"
         Me.cboAgency.Size = New System.Drawing.Size(304, 21)

@@ -78,7 +78,7 @@ Partial Class ctlMiscellaneous
         'cboStaffMemberAssigned
         '
         Me.cboStaffMemberAssigned.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboStaffMemberAssigned.ItemHeight = 13
+        Me.cboStaffMemberAssigned.ItemHeight = 14
         Me.cboStaffMemberAssigned.Location = New System.Drawing.Point(140, 170)
         Me.cboStaffMemberAssigned.Name = "cboStaffMemberAssigned"
         Me.cboStaffMemberAssigned.Size = New System.Drawing.Size(320, 21)
@@ -138,7 +138,7 @@ Partial Class ctlMiscellaneous
         'cboPrimaryGroceryWholesaler
         '
         Me.cboPrimaryGroceryWholesaler.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboPrimaryGroceryWholesaler.ItemHeight = 13
+        Me.cboPrimaryGroceryWholesaler.ItemHeight = 14
         Me.cboPrimaryGroceryWholesaler.Location = New System.Drawing.Point(5, 16)
         Me.cboPrimaryGroceryWholesaler.Name = "cboPrimaryGroceryWholesaler"
         Me.cboPrimaryGroceryWholesaler.Size = New System.Drawing.Size(320, 21)
@@ -179,7 +179,7 @@ Partial Class ctlMiscellaneous
         'cboFormulaWholesaler
         '
         Me.cboFormulaWholesaler.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboFormulaWholesaler.ItemHeight = 13
+        Me.cboFormulaWholesaler.ItemHeight = 14
         Me.cboFormulaWholesaler.Location = New System.Drawing.Point(5, 16)
         Me.cboFormulaWholesaler.Name = "cboFormulaWholesaler"
         Me.cboFormulaWholesaler.Size = New System.Drawing.Size(320, 21)
@@ -189,7 +189,7 @@ Partial Class ctlMiscellaneous
         'cboMilkOrPharmacyWholesaler
         '
         Me.cboMilkOrPharmacyWholesaler.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboMilkOrPharmacyWholesaler.ItemHeight = 13
+        Me.cboMilkOrPharmacyWholesaler.ItemHeight = 14
         Me.cboMilkOrPharmacyWholesaler.Location = New System.Drawing.Point(6, 16)
         Me.cboMilkOrPharmacyWholesaler.Name = "cboMilkOrPharmacyWholesaler"
         Me.cboMilkOrPharmacyWholesaler.Size = New System.Drawing.Size(320, 21)
@@ -282,7 +282,7 @@ Partial Class ctlMiscellaneous
         'cboPrimaryAgency
         '
         Me.cboPrimaryAgency.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboPrimaryAgency.ItemHeight = 13
+        Me.cboPrimaryAgency.ItemHeight = 14
         Me.cboPrimaryAgency.Location = New System.Drawing.Point(140, 194)
         Me.cboPrimaryAgency.Name = "cboPrimaryAgency"
         Me.cboPrimaryAgency.Size = New System.Drawing.Size(320, 21)

@@ -156,7 +156,7 @@ Partial Class ctlSoleOwnershipBusiness
         'cboMailingState
         '
         Me.cboMailingState.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboMailingState.ItemHeight = 13
+        Me.cboMailingState.ItemHeight = 14
         Me.cboMailingState.Location = New System.Drawing.Point(401, 48)
         Me.cboMailingState.Name = "cboMailingState"
         Me.cboMailingState.Size = New System.Drawing.Size(47, 21)
@@ -420,7 +420,7 @@ Partial Class ctlSoleOwnershipBusiness
         'cboState
         '
         Me.cboState.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboState.ItemHeight = 13
+        Me.cboState.ItemHeight = 14
         Me.cboState.Location = New System.Drawing.Point(648, 16)
         Me.cboState.Name = "cboState"
         Me.cboState.Size = New System.Drawing.Size(48, 21)
@@ -462,7 +462,7 @@ Partial Class ctlSoleOwnershipBusiness
         '
         Me.cboCity.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboCity.Enabled = False
-        Me.cboCity.ItemHeight = 13
+        Me.cboCity.ItemHeight = 14
         Me.cboCity.Location = New System.Drawing.Point(320, 40)
         Me.cboCity.Name = "cboCity"
         Me.cboCity.Size = New System.Drawing.Size(224, 21)
@@ -482,7 +482,7 @@ Partial Class ctlSoleOwnershipBusiness
         'cboCounty
         '
         Me.cboCounty.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboCounty.ItemHeight = 13
+        Me.cboCounty.ItemHeight = 14
         Me.cboCounty.Location = New System.Drawing.Point(64, 40)
         Me.cboCounty.Name = "cboCounty"
         Me.cboCounty.Size = New System.Drawing.Size(216, 21)

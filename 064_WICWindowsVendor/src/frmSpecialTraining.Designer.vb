@@ -65,7 +65,7 @@ Partial Class frmSpecialTraining
         'cboTrainingType
         '
         Me.cboTrainingType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboTrainingType.ItemHeight = 13
+        Me.cboTrainingType.ItemHeight = 14
         Me.cboTrainingType.Location = New System.Drawing.Point(272, 12)
         Me.cboTrainingType.Name = "cboTrainingType"
         Me.cboTrainingType.Size = New System.Drawing.Size(264, 21)

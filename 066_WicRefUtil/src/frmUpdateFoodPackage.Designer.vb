@@ -61,7 +61,7 @@ Partial Class frmUpdateFoodPackage
         'cboWIC
         '
         Me.cboWIC.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboWIC.ItemHeight = 13
+        Me.cboWIC.ItemHeight = 14
         Me.cboWIC.Location = New System.Drawing.Point(160, 64)
         Me.cboWIC.Name = "cboWIC"
         Me.cboWIC.Size = New System.Drawing.Size(249, 21)
@@ -127,7 +127,7 @@ Partial Class frmUpdateFoodPackage
         'cboAgeCategory
         '
         Me.cboAgeCategory.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboAgeCategory.ItemHeight = 13
+        Me.cboAgeCategory.ItemHeight = 14
         Me.cboAgeCategory.Location = New System.Drawing.Point(160, 88)
         Me.cboAgeCategory.Name = "cboAgeCategory"
         Me.cboAgeCategory.Size = New System.Drawing.Size(248, 21)

@@ -70,7 +70,7 @@ Partial Class frmUpdateFoodPackageItem
         Me.cboPrescription.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cboPrescription.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboPrescription.ItemHeight = 13
+        Me.cboPrescription.ItemHeight = 14
         Me.cboPrescription.Location = New System.Drawing.Point(191, 64)
         Me.cboPrescription.Name = "cboPrescription"
         Me.cboPrescription.Size = New System.Drawing.Size(392, 21)
@@ -129,7 +129,7 @@ Partial Class frmUpdateFoodPackageItem
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cboDefaultFoodPackage.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboDefaultFoodPackage.Enabled = False
-        Me.cboDefaultFoodPackage.ItemHeight = 13
+        Me.cboDefaultFoodPackage.ItemHeight = 14
         Me.cboDefaultFoodPackage.Location = New System.Drawing.Point(191, 14)
         Me.cboDefaultFoodPackage.Name = "cboDefaultFoodPackage"
         Me.cboDefaultFoodPackage.Size = New System.Drawing.Size(359, 21)

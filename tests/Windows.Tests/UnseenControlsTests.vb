@@ -54,4 +54,20 @@ Public Class UnseenControlsTests
         End Using
     End Sub
 
+    ''' <summary>Issue 71: the lists of the P8 Formula Usage, report period/agency, FI redemption and outreach listing dialogs
+    ''' and the vendor Special Training window (061, 064): each list's entries are taller than a line of their font (Mono
+    ''' draws no entry of a ComboBox whose ItemHeight is 13; the lists opened blank).</summary>
+    <Fact>
+    Public Sub TheDropDownListsDrawTheirEntries()
+        For Each window As Control In {New WIC.Windows.Common.frmFormulaUsage(), New WIC.Windows.Common.frmReportDialogWithReportPeriodAgency(), New WIC.Windows.Common.frmFIRedemptionDialog(), New WIC.Windows.Common.frmOutreachListingDialog(), New WIC.Windows.Vendor.frmSpecialTraining()}
+            Dim pending As New Stack(Of Control)({window})
+            Do While pending.Count > 0
+                Dim item = pending.Pop()
+                For Each child As Control In item.Controls : pending.Push(child) : Next
+                If TypeOf item Is ComboBox Then Assert.True(DirectCast(item, ComboBox).ItemHeight > item.Font.Height, window.Name & "." & item.Name)
+            Loop
+            window.Dispose()
+        Next
+    End Sub
+
 End Class

@@ -151,7 +151,7 @@ Partial Class frmRecordReplacementItem
         'cboProduct
         '
         Me.cboProduct.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboProduct.ItemHeight = 13
+        Me.cboProduct.ItemHeight = 14
         Me.cboProduct.Location = New System.Drawing.Point(136, 48)
         Me.cboProduct.Name = "cboProduct"
         Me.cboProduct.Size = New System.Drawing.Size(344, 21)
