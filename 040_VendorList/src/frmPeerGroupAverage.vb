@@ -144,6 +144,8 @@ Public Class frmPeerGroupAverage
                                 .CellTemplate = New DataGridViewTextBoxCell
                                 .HeaderText = OverridePriceColumnHeading
                                 .Width = OverridePriceColumnWidth
+                                ' Mono generates each column of a list that is no IBindingList read-only.
+                                .ReadOnly = False
                                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                                 .DefaultCellStyle.Format = "C"
                                 .Visible = True
@@ -260,7 +262,7 @@ Public Class frmPeerGroupAverage
                 ' part has fewer than three digits. For example, "12.50" floors to 12, which
                 ' has two digits.
                 Select Case ((intDecimalLocation >= 0 AndAlso intPosition > intDecimalLocation) _
-                                OrElse (Convert.ToInt32(Math.Floor(sender.Text)).ToString.Length < 3))
+                                OrElse (Convert.ToInt32(Math.Floor(Val(sender.Text))).ToString.Length < 3))
                     Case True
                         ' the cursor is after the decimal, so allow the event to occur
                         ' if we are highlighting text

@@ -204,6 +204,27 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(3.3D, CDec(central.ExecuteScalar("SELECT MAXPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 1 AND DISTRIBUTIONITEMID = 201")))
     End Sub
 
+    ''' <summary>V8: an Override Amount typed into Peer Group Average (040 frmPeerGroupAverage) begins the cell's edit, is
+    ''' taken and saved by OK.</summary>
+    <Fact>
+    Public Sub AnOverrideAmountTypedInThePeerGroupAverageIsSaved()
+        Using form As New VendorList.frmPeerGroupAverage With {.PeerGroup = New PeerGroup With {.PeerGroupCode = 1, .Description = "Large stores", .PercentOver = "10"}}
+            form.Show()
+            Dim grid = PeerGroupAverageMember(Of System.Windows.Forms.DataGridView)(form, "dgdFoodItem")
+            grid.CurrentCell = grid("OverridePrice", 0)
+            Assert.True(grid.BeginEdit(True))
+            grid.EditingControl.Text = "17.50"
+            grid.EndEdit()
+            PeerGroupAverageMember(Of System.Windows.Forms.Button)(form, "btnOK").PerformClick()
+        End Using
+
+        Assert.Equal(17.5D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT OVERRIDEPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 1 AND DISTRIBUTIONITEMID = 203")))
+    End Sub
+
+    Private Shared Function PeerGroupAverageMember(Of T)(ByVal form As Object, ByVal name As String) As T
+        Return CType(form.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), T)
+    End Function
+
     ''' <summary>V9: High Risk Criteria lists the shipped criteria, the total (TOT) that makes a vendor high risk among them.</summary>
     ''' <summary>U5: a violation classification added in the reference utility (frmViolationClassification) is read back to edit.</summary>
     <Fact>
