@@ -402,9 +402,12 @@ Public Class frmPeerGroupAverage
             End If
 
             ' Runs after the save so the recalculation sees the overrides just stored. The
-            ' grid is then reloaded so it shows the recalculated prices.
+            ' grid is then reloaded so it shows the recalculated prices, its columns generated
+            ' and laid out again (Mono drops the generated columns on a new data source).
             trans.fromXML(ServiceInstance.VendorServices.RecalculatePeerPrice(Val(mPeerGroup.PercentOver), mPeerGroup.PeerGroupCode), CType(recalculatedItems, Object))
+            dgdFoodItem.AutoGenerateColumns = True
             BindDataToGrid()
+            LoadGridLayout()
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally

@@ -221,6 +221,19 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(17.5D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT OVERRIDEPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 1 AND DISTRIBUTIONITEMID = 203")))
     End Sub
 
+    ''' <summary>V8: Recalculate Prices in Peer Group Average leaves its grid showing the Small stores' new average and
+    ''' maximum of item 203, from Corner Grocery's and Capital Pharmacy's latest price lists (16.49, 15.79).</summary>
+    <Fact>
+    Public Sub RecalculatedPricesShowInThePeerGroupAverageGrid()
+        Using form As New VendorList.frmPeerGroupAverage With {.PeerGroup = New PeerGroup With {.PeerGroupCode = 2, .Description = "Small stores", .PercentOver = "10"}}
+            form.Show()
+            PeerGroupAverageMember(Of System.Windows.Forms.Button)(form, "btnRecalculatePrices").PerformClick()
+
+            Dim grid = PeerGroupAverageMember(Of System.Windows.Forms.DataGridView)(form, "dgdFoodItem")
+            Assert.Equal({16.14D, 17.75D}, {CDec(grid("AveragePrice", 0).Value), CDec(grid("MaxPrice", 0).Value)})
+        End Using
+    End Sub
+
     Private Shared Function PeerGroupAverageMember(Of T)(ByVal form As Object, ByVal name As String) As T
         Return CType(form.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), T)
     End Function
