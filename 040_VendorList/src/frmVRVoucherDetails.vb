@@ -151,17 +151,6 @@ Public Class frmVRVoucherDetails
     End Sub
 
     ''' <summary>
-    ''' The sum of the amounts allowed for the voucher's items.
-    ''' </summary>
-    Private Function TotalAllowedAmount() As Decimal
-        Dim total As Decimal = 0
-        For Each item As VoucherDetailItem In mVoucherDetailItems
-            total += item.AllowAmount
-        Next
-        Return total
-    End Function
-
-    ''' <summary>
     ''' Checks the entries; returns False after telling the user what is missing.
     ''' </summary>
     Private Function EntriesAreValid() As Boolean
@@ -255,8 +244,9 @@ Public Class frmVRVoucherDetails
 
         If Not EntriesAreValid() Then Exit Sub
 
-        ' Paying more than the items allow needs the voucher redemption security code.
-        If CDec(txtPaidAmt.Text) > TotalAllowedAmount() Then
+        ' A redemption date outside the instrument's first and last day to use needs the voucher redemption security code.
+        Dim fiSet As WIC.FoodInstruments.FoodInstrumentSet = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent.GetFoodInstrumentSet(txtVoucherNumber.Text.Trim)
+        If dtpRedeemedDate.Value.Date < fiSet.FirstUseDate.Date OrElse dtpRedeemedDate.Value.Date > fiSet.LastUseDate.Date Then
             Dim frmAuthorize As New frmVRAuthorize
             Try
                 If frmAuthorize.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub

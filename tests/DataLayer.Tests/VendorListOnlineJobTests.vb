@@ -153,6 +153,20 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(1, found.Count)
     End Sub
 
+    ''' <summary>V10 Add voucher redeemed outside its first and last day to use: the security code dialog (040
+    ''' frmVRAuthorize) takes the code the README names and closes with OK.</summary>
+    <Fact>
+    Public Sub TheShippedVoucherSecurityCodePassesItsDialog()
+        Using dialog As New VendorList.frmVRAuthorize
+            AddHandler dialog.Shown, Sub() dialog.BeginInvoke(New Action(Sub()
+                                                                           dialog.Controls.Find("txtSecurityCode", True)(0).Text = "VRSC"
+                                                                           CType(dialog.Controls.Find("btnOK", True)(0), System.Windows.Forms.Button).PerformClick()
+                                                                           If dialog.Visible Then dialog.Close()
+                                                                       End Sub))
+            Assert.Equal(System.Windows.Forms.DialogResult.OK, dialog.ShowDialog())
+        End Using
+    End Sub
+
     ''' <summary>V3: the online price survey's page (Price Survey, through 053's client) is the URL the window adds to.</summary>
     <Fact>
     Public Sub ThePriceSurveyPageIsAPlainUrl()
