@@ -194,7 +194,7 @@ Partial Public Class frmClinics
                 dgServiceSites.Refresh()
                 dgServiceSites.BindingContext = New BindingContext
 
-                mServiceSites(dgServiceSites.CurrentCell.RowNumber) = serviceSiteDialog.ServiceSite
+                mServiceSites(RowIndex) = serviceSiteDialog.ServiceSite
                 dgServiceSites.ScrollToRow(dgServiceSites.CurrentCell.RowNumber)
                 dgServiceSites.DataSource = mServiceSites
                 dgServiceSites.Refresh()

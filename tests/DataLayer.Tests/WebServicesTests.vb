@@ -56,6 +56,34 @@ Public Class WebServicesTests
         Assert.Equal("RIVERSIDE FAMILY HEALTH", saved.MedicalClinicName)
     End Sub
 
+    ''' <summary>Y1 Clinic Information (007 frmClinics): the second clinic picked, Edit, area code 217 (and its issuance
+    ''' frequency), OK; the list still shows each clinic once, so Edit on the first row opens the first clinic.</summary>
+    <Fact>
+    Public Sub AClinicEditedInY1IsListedOnceBesideTheOthers()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each dialog In System.Windows.Forms.Application.OpenForms.OfType(Of WicSystemAdmin.frmClinic)().ToList()
+                                        answer.Stop()
+                                        CType(dialog.Controls.Find("cboIssuanceFrequency", True).Single(), System.Windows.Forms.ComboBox).SelectedIndex = 1
+                                        dialog.Controls.Find("umeAreaCode", True).Single().Text = "217"
+                                        CType(dialog.Controls.Find("btnOK", True).Single(), System.Windows.Forms.Button).PerformClick()
+                                    Next
+                                End Sub
+        answer.Start()
+        Using form As New WicSystemAdmin.frmClinics With {.AgencyId = "010"}
+            form.Show()
+            Dim grid = CType(form.Controls.Find("dgServiceSites", True).Single(), System.Windows.Forms.DataGrid)
+            grid.CurrentCell = New System.Windows.Forms.DataGridCell(1, 0)
+            form.GetType().GetMethod("dgServiceSites_MouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form, {grid, New System.Windows.Forms.MouseEventArgs(System.Windows.Forms.MouseButtons.Left, 1, 0, 0, 0)})
+            CType(form.Controls.Find("btnEdit", True).Single(), System.Windows.Forms.Button).PerformClick()
+
+            Assert.Equal({"011 Central Clinic ", "012 North Clinic 217"}, CType(grid.DataSource, IList).Cast(Of WIC.Utilities.ServiceSite)().Select(Function(s) s.ServiceSiteId & " " & s.Name & " " & s.Areacode))
+        End Using
+        answer.Dispose()
+    End Sub
+
     <Fact>
     Public Sub SelectClinicFindsAClinicOnlineUnlessTheCentralDatabaseFlagsItOffline()
         ' What Select Clinic (X3) asks: North Clinic has no offline flag, here or at the central server.
