@@ -224,12 +224,12 @@ Public Class VendorListOnlineJobTests
     Public Sub AnOverrideAmountTypedInThePeerGroupAverageIsSaved()
         Using form As New VendorList.frmPeerGroupAverage With {.PeerGroup = New PeerGroup With {.PeerGroupCode = 1, .Description = "Large stores", .PercentOver = "10"}}
             form.Show()
-            Dim grid = PeerGroupAverageMember(Of System.Windows.Forms.DataGridView)(form, "dgdFoodItem")
+            Dim grid = CType(form.Controls.Find("dgdFoodItem", True).Single(), System.Windows.Forms.DataGridView)
             grid.CurrentCell = grid("OverridePrice", 0)
             Assert.True(grid.BeginEdit(True))
             grid.EditingControl.Text = "17.50"
             grid.EndEdit()
-            PeerGroupAverageMember(Of System.Windows.Forms.Button)(form, "btnOK").PerformClick()
+            CType(form.Controls.Find("btnOK", True).Single(), System.Windows.Forms.Button).PerformClick()
         End Using
 
         Assert.Equal(17.5D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT OVERRIDEPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 1 AND DISTRIBUTIONITEMID = 203")))
@@ -241,16 +241,12 @@ Public Class VendorListOnlineJobTests
     Public Sub RecalculatedPricesShowInThePeerGroupAverageGrid()
         Using form As New VendorList.frmPeerGroupAverage With {.PeerGroup = New PeerGroup With {.PeerGroupCode = 2, .Description = "Small stores", .PercentOver = "10"}}
             form.Show()
-            PeerGroupAverageMember(Of System.Windows.Forms.Button)(form, "btnRecalculatePrices").PerformClick()
+            CType(form.Controls.Find("btnRecalculatePrices", True).Single(), System.Windows.Forms.Button).PerformClick()
 
-            Dim grid = PeerGroupAverageMember(Of System.Windows.Forms.DataGridView)(form, "dgdFoodItem")
+            Dim grid = CType(form.Controls.Find("dgdFoodItem", True).Single(), System.Windows.Forms.DataGridView)
             Assert.Equal({16.14D, 17.75D}, {CDec(grid("AveragePrice", 0).Value), CDec(grid("MaxPrice", 0).Value)})
         End Using
     End Sub
-
-    Private Shared Function PeerGroupAverageMember(Of T)(ByVal form As Object, ByVal name As String) As T
-        Return CType(form.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), T)
-    End Function
 
     ''' <summary>V9: High Risk Criteria lists the shipped criteria, the total (TOT) that makes a vendor high risk among them.</summary>
     ''' <summary>U5: a violation classification added in the reference utility (frmViolationClassification) is read back to edit.</summary>
