@@ -122,4 +122,22 @@ Public Class VendorListJobTests
         Assert.Equal(3.49D, item.VendorPrice)
     End Sub
 
+    ''' <summary>
+    ''' VF1: a vendor's physical address saved with a legal municipality (061 ctlAddressManager's City list sets it alone)
+    ''' takes the municipality's name as its City, shown by the Vendor List; a mailing address keeps its typed city.
+    ''' </summary>
+    <Fact>
+    Public Sub APhysicalAddressTakesItsMunicipalitysNameAsItsCity()
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('000241', 'River Grocery', '2041', '3')")
+        Dim changes As New dsAddressesAndContacts
+        changes.Addresses.AddAddressesRow(-1, "VENDOR", "000241", "Phys", "", "Y", "-1", "45 River Road", "", "Capital City", "TS", "990410000", "002", "", "0002")
+        changes.Addresses.AddAddressesRow(-2, "VENDOR", "000241", "Mail", "", "Y", "-1", "PO Box 7", "", "Springfield", "TS", "990420000", "", "", "")
+        Call New SystemManager().SaveAddressesAndContacts(changes)
+
+        Dim found = New VendorServicesAgent().SearchForVendorListItems("", "", "", "", "3", "99041", "", "", "", "", "", "", "", "", "", "")
+
+        Assert.Equal("Rivertown", Assert.Single(found).PhysicalCityName)
+        Assert.Equal("Springfield", mServer.NewHelper().ExecuteScalar("SELECT City FROM Address WHERE AddressID = " & changes.Addresses(1).AddressID))
+    End Sub
+
 End Class
