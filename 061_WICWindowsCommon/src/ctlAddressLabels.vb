@@ -107,7 +107,7 @@ Public Class ctlAddressLabels
     Private Sub LoadLabelTypes()
         With cboLabelType
             .BindingContext = New BindingContext
-            .DataSource = [Enum].GetNames(GetType(WIC.Common.AddressLabelSettings.lteLabelTypeEnumType))
+            .DataSource = New String() {"Avery4013", "Avery5160", "Avery5163"}
             .SelectedIndex = -1
         End With
     End Sub
