@@ -269,9 +269,9 @@ Public Class frmOnSiteGroup
 
             End If
 
-            ' The sheet maximum is looked up only when notifications and labels are both on and a
+            ' The sheet maximum is looked up when labels go with notifications or mailing and a
             ' printer is chosen.
-            If PendingTerminationCheckBox.Checked And (CtlAddressLabels.chkGenerateLabelsFirst.Checked = True And CtlAddressLabels.cboLabelPrinters.SelectedIndex <> -1) Then
+            If (PendingTerminationCheckBox.Checked Or chkMailingChecks.Checked) And (CtlAddressLabels.chkGenerateLabelsFirst.Checked = True And CtlAddressLabels.cboLabelPrinters.SelectedIndex <> -1) Then
 
                 strLabelType = CtlAddressLabels.LabelType
             End If

@@ -60,4 +60,23 @@ Public Class ParticipantListTests
         End Using
     End Sub
 
+    ''' <summary>P5 Work with On-site Group: labels first with Mailing Benefits alone, Avery5160 from position 1, are not refused
+    ''' as past the sheet (h75d's walk: "must be between 1 and 0").</summary>
+    <Fact>
+    Public Sub OnSiteGroupLabelsWithMailingAloneFromPositionOneAreNotRefused()
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Using form As New ParticipantList.frmOnSiteGroup()
+            CType(form.Controls.Find("chkMailingChecks", True)(0), System.Windows.Forms.CheckBox).Checked = True
+            With CType(form.Controls.Find("CtlAddressLabels", True)(0), WIC.Windows.Common.ctlAddressLabels)
+                .chkGenerateLabelsFirst.Checked = True
+                .cboLabelPrinters.BindingContext = New System.Windows.Forms.BindingContext : .cboLabelPrinters.DataSource = {"WIC_Printer"} : .cboLabelPrinters.SelectedIndex = 0
+                .cboLabelType.BindingContext = New System.Windows.Forms.BindingContext : .cboLabelType.DataSource = {"Avery5160"} : .cboLabelType.SelectedIndex = 0
+                .txtStartingLabelPosition.Text = "1"
+            End With
+            Assert.Throws(Of Reflection.TargetInvocationException)(Sub() GetType(ParticipantList.frmOnSiteGroup).GetMethod("Verify", flags).Invoke(form, Nothing))
+            Dim rules = System.Linq.Enumerable.Cast(Of Object)(CType(GetType(ParticipantList.frmOnSiteGroup).GetField("mBrokenRules", flags).GetValue(form), Collections.IEnumerable))
+            Assert.DoesNotContain(rules, Function(r) CStr(CallByName(r, "Message", CallType.Get)).Contains("starting label position"))
+        End Using
+    End Sub
+
 End Class
