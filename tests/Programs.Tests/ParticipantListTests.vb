@@ -79,4 +79,22 @@ Public Class ParticipantListTests
         End Using
     End Sub
 
+    ''' <summary>P5 Work with On-site Group: Generate Labels First cleared and checked again (with a notification) still offers the
+    ''' label printers and stocks it offered (h75d's walk: both lists were empty, and Apply said 'Invalid Label Type.').</summary>
+    <Fact>
+    Public Sub OnSiteGroupLabelsCheckedAgainStillOfferThePrintersAndStocks()
+        Using form As New ParticipantList.frmOnSiteGroup()
+            CType(form.Controls.Find("PendingTerminationCheckBox", True)(0), System.Windows.Forms.CheckBox).Checked = True
+            With CType(form.Controls.Find("CtlAddressLabels", True)(0), WIC.Windows.Common.ctlAddressLabels)
+                .cboLabelPrinters.BindingContext = New System.Windows.Forms.BindingContext : .cboLabelPrinters.DataSource = {"WIC_Printer"}
+                .cboLabelType.BindingContext = New System.Windows.Forms.BindingContext : .cboLabelType.DataSource = {"Avery5160", "Avery5163"}
+                .chkGenerateLabelsFirst.Checked = True
+                .chkGenerateLabelsFirst.Checked = False
+                .chkGenerateLabelsFirst.Checked = True
+                Assert.Equal(1, .cboLabelPrinters.Items.Count)
+                Assert.Equal(2, .cboLabelType.Items.Count)
+            End With
+        End Using
+    End Sub
+
 End Class
