@@ -269,9 +269,9 @@ Public Class frmOnSiteGroup
 
             End If
 
-            ' The sheet maximum is looked up only when notifications and labels are both on and a
+            ' The sheet maximum is looked up when labels go with notifications or mailing and a
             ' printer is chosen.
-            If PendingTerminationCheckBox.Checked And (CtlAddressLabels.chkGenerateLabelsFirst.Checked = True And CtlAddressLabels.cboLabelPrinters.SelectedIndex <> -1) Then
+            If (PendingTerminationCheckBox.Checked Or chkMailingChecks.Checked) And (CtlAddressLabels.chkGenerateLabelsFirst.Checked = True And CtlAddressLabels.cboLabelPrinters.SelectedIndex <> -1) Then
 
                 strLabelType = CtlAddressLabels.LabelType
             End If
@@ -1081,10 +1081,10 @@ Public Class frmOnSiteGroup
             ' Label settings are reset only when neither mailing nor label generation is checked.
             If Not chkMailingChecks.Checked And Not CtlAddressLabels.chkGenerateLabelsFirst.Checked Then
                 CtlAddressLabels.txtStartingLabelPosition.Enabled = False
-                CtlAddressLabels.cboLabelPrinters.DataSource = Nothing
+                CtlAddressLabels.cboLabelPrinters.SelectedIndex = -1
                 CtlAddressLabels.cboLabelPrinters.Enabled = False
                 CtlAddressLabels.cboLabelType.Enabled = False
-                CtlAddressLabels.cboLabelType.DataSource = Nothing
+                CtlAddressLabels.cboLabelType.SelectedIndex = -1
                 CtlAddressLabels.chkGenerateLabelsFirst.Checked = False
                 CtlAddressLabels.chkPauseAfterGeneratingLabels.Checked = False
                 CtlAddressLabels.chkPauseAfterGeneratingLabels.Enabled = False
