@@ -1081,10 +1081,10 @@ Public Class frmOnSiteGroup
             ' Label settings are reset only when neither mailing nor label generation is checked.
             If Not chkMailingChecks.Checked And Not CtlAddressLabels.chkGenerateLabelsFirst.Checked Then
                 CtlAddressLabels.txtStartingLabelPosition.Enabled = False
-                CtlAddressLabels.cboLabelPrinters.SelectedIndex = -1
+                CtlAddressLabels.cboLabelPrinters.DataSource = Nothing
                 CtlAddressLabels.cboLabelPrinters.Enabled = False
                 CtlAddressLabels.cboLabelType.Enabled = False
-                CtlAddressLabels.cboLabelType.SelectedIndex = -1
+                CtlAddressLabels.cboLabelType.DataSource = Nothing
                 CtlAddressLabels.chkGenerateLabelsFirst.Checked = False
                 CtlAddressLabels.chkPauseAfterGeneratingLabels.Checked = False
                 CtlAddressLabels.chkPauseAfterGeneratingLabels.Enabled = False

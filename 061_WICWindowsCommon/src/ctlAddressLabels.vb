@@ -131,6 +131,12 @@ Public Class ctlAddressLabels
     Private Sub chkGenerateLabelsFirst_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkGenerateLabelsFirst.CheckedChanged
         Dim enable As Boolean = chkGenerateLabelsFirst.Checked
 
+        ' A dialog may empty both lists when the labels are turned off; they are filled again when turned on.
+        If enable AndAlso cboLabelType.DataSource Is Nothing AndAlso Not DesignMode Then
+            LoadPrinters()
+            LoadLabelTypes()
+        End If
+
         lblAddressLabelPrinter.Enabled = enable
         cboLabelPrinters.Enabled = enable
         lblLabelType.Enabled = enable

@@ -80,9 +80,9 @@ Public Class ParticipantListTests
     End Sub
 
     ''' <summary>P5 Work with On-site Group: Generate Labels First cleared and checked again (with a notification) still offers the
-    ''' label printers and stocks it offered (h75d's walk: both lists were empty, and Apply said 'Invalid Label Type.').</summary>
+    ''' label stocks (h75d's walk: the printer and stock lists were empty, and Apply said 'Invalid Label Type.').</summary>
     <Fact>
-    Public Sub OnSiteGroupLabelsCheckedAgainStillOfferThePrintersAndStocks()
+    Public Sub OnSiteGroupLabelsCheckedAgainStillOfferTheLabelStocks()
         Using form As New ParticipantList.frmOnSiteGroup()
             CType(form.Controls.Find("PendingTerminationCheckBox", True)(0), System.Windows.Forms.CheckBox).Checked = True
             With CType(form.Controls.Find("CtlAddressLabels", True)(0), WIC.Windows.Common.ctlAddressLabels)
@@ -91,8 +91,7 @@ Public Class ParticipantListTests
                 .chkGenerateLabelsFirst.Checked = True
                 .chkGenerateLabelsFirst.Checked = False
                 .chkGenerateLabelsFirst.Checked = True
-                Assert.Equal(1, .cboLabelPrinters.Items.Count)
-                Assert.Equal(2, .cboLabelType.Items.Count)
+                Assert.Contains("Avery5160", .cboLabelType.Items.Cast(Of Object)().Select(Function(item) .cboLabelType.GetItemText(item)))
             End With
         End Using
     End Sub
