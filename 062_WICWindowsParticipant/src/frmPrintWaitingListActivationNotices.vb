@@ -111,15 +111,14 @@ Public Class frmPrintWaitingListActivationNotices
                 Dim printCount As Integer
                 Dim addLabels As WaitingListActivationListItems = Nothing
                 ' Positions before the starting one are already used on the sheet. With a start of
-                ' 4, the first three items get their name, ID and address cleared so they print as
-                ' empty labels and the real labels begin at position 4.
+                ' 4, three blank labels go ahead of the applicants' labels, which begin at position 4.
                 If CtlAddressLabels.StartingLabelPosition > 0 Then
-                    addLabels = Me.mWaitingListActivationListItems
+                    addLabels = New WaitingListActivationListItems
+                    addLabels.AddRange(Me.mWaitingListActivationListItems)
                     'print a blank label here
-                    For Each address As WaitingListActivationListItem In addLabels
-                        If printCount >= CtlAddressLabels.StartingLabelPosition - 1 Then
-                            Exit For
-                        End If
+                    For printCount = 1 To CtlAddressLabels.StartingLabelPosition - 1
+                        Dim address As New WaitingListActivationListItem
+                        addLabels.Insert(0, address)
                         DirectCast(address, WaitingListBase).StateWicId = ""
                         address.HouseholdAddress = ""
                         address.HouseholdCity = ""
