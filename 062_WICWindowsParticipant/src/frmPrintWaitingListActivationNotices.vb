@@ -116,7 +116,7 @@ Public Class frmPrintWaitingListActivationNotices
                     addLabels = New WaitingListActivationListItems
                     addLabels.AddRange(Me.mWaitingListActivationListItems)
                     'print a blank label here
-                    For printCount = 1 To CtlAddressLabels.StartingLabelPosition - 1
+                    Do While printCount < CtlAddressLabels.StartingLabelPosition - 1
                         Dim address As New WaitingListActivationListItem
                         addLabels.Insert(0, address)
                         DirectCast(address, WaitingListBase).StateWicId = ""
@@ -129,7 +129,7 @@ Public Class frmPrintWaitingListActivationNotices
                         address.FirstName = ""
 
                         printCount = printCount + 1
-                    Next
+                    Loop
                 End If
                 ' The same PrintSettings object is used for the labels and then for the notices,
                 ' so the printer chosen here is the default in the second print dialog.
