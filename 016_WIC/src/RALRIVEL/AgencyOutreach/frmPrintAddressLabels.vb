@@ -355,8 +355,8 @@ Public Class frmPrintAddressLabels
                     End If
 
                     'Format the Zip code.
-                    If IsNumeric(outreachAgency.ZipCode) Then
-                        ' Nine digits format as, for example, 123456789 → "12345 - 6789".
+                    If IsNumeric(outreachAgency.ZipCode) AndAlso outreachAgency.ZipCode.Length = 9 Then
+                        ' Nine digits format as, for example, 123456789 → "12345 - 6789"; five stay as they are.
                         outreachAgency.ZipCode = CType(outreachAgency.ZipCode, Double).ToString(ZipFormat)
                     End If
 
