@@ -263,4 +263,27 @@ Public Class IssueBenefitsJobTests
         Assert.True(agent.IsMotherOfInfantReceivingMoreThanMaximumAmountOfFormula("20000003", 3))
     End Sub
 
+    ''' <summary>P5 Work with On-site Group > Issue Benefits (009 CheckProcess, dialog mode) for two households with no
+    ''' certification: each member is named and told why (issue 78: "Message BC10454 is not available.").</summary>
+    <Fact>
+    Public Sub OnSiteIssueTellsEachUncertifiedMemberByNameThatTheyAreNotCertified()
+        AddHousehold("10000781") : AddMember("20000781", "10000781", "Nora", Today.AddYears(-30), "P")
+        AddHousehold("10000782") : AddMember("20000782", "10000782", "Maria", Today.AddYears(-25), "P")
+        Dim told As New List(Of String)
+        Dim user As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler user.Tick, Sub()
+                                  For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToArray()
+                                      told.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)))
+                                      box.Close()
+                                  Next
+                              End Sub
+        Dim process = NewCheckProcess()
+        user.Start()
+        For Each household In {"10000781", "10000782"}
+            Assert.Empty(process.GetQualifiedMembers(process.GetMembersInfos(household), False, True))
+        Next
+        user.Stop()
+        Assert.Equal({"20000781 Lee, Nora", "20000782 Lee, Maria"}.Select(Function(m) "Benefits will not be issued for participant " & m & vbCrLf & "Reason: The participant is not in a valid certification."), told)
+    End Sub
+
 End Class
