@@ -8874,9 +8874,9 @@ CREATE TABLE MONITORINGAREA (
 
 -- MONITORINGVISITSCHEDULE: a vendor's monitoring visit planned for a date and a monitor (059 dsMonitoringVisit;
 -- VendorList's Manage Monitoring Visits, through uspVendorSaveScheduledMonitoringVisits and
--- uspVendorGetScheduledMonitoringVisit).
+-- uspVendorGetScheduledMonitoringVisit); its SCHEDULEID is the ID of the visit's event or follow-up.
 CREATE TABLE MONITORINGVISITSCHEDULE (
-    SCHEDULEID int IDENTITY(1,1) NOT NULL,
+    SCHEDULEID int NOT NULL,
     PARENTID int NULL,
     VENDORID varchar(6) NULL,
     MONITORRESOURCEID int NULL,

@@ -163,14 +163,13 @@ Public Class frmScheduleMonitoringVisit
                 Case WIC.Windows.Common.FormModeTypeEnum.Edit
                     Me.Text = Me.Text.Replace("Schedule", "Reschedule")
                     Me.HelpProvider1.SetHelpKeyword(Me, "19500")
-                    ' In Edit mode LoadData runs after this, so a stored schedule row's date
-                    ' replaces ScheduleDate. In the other modes ScheduleDate is written last and
-                    ' wins.
+                    ' LoadData runs after this, so a stored schedule row's date replaces
+                    ' ScheduleDate (in View as well).
                     Me.uccDateOfVisit.Value = ScheduleDate
                     LoadData()
                 Case Else
-                    LoadData()
                     Me.uccDateOfVisit.Value = ScheduleDate
+                    LoadData()
                     Me.cboMonitoringResource.Enabled = False
                     Me.uccDateOfVisit.Enabled = False
                     Me.btnOK.Visible = False
@@ -196,7 +195,7 @@ Public Class frmScheduleMonitoringVisit
                     Me.uccDateOfVisit.Value = .DATESCHEDULED
 
                     Try
-                        Me.cboMonitoringResource.SelectedValue = .MonitorResourceId
+                        Me.cboMonitoringResource.SelectedValue = CInt(.MonitorResourceId)
                     Catch ex As Exception
                         Me.cboMonitoringResource.SelectedIndex = -1
                         Me.cboMonitoringResource.SelectedIndex = -1

@@ -123,6 +123,35 @@ Public Class VendorFolderJobTests
     End Sub
 
     ''' <summary>
+    ''' Issue 79: a monitoring visit scheduled from the Event Log (frmScheduleMonitoringVisit, Add Event, then Add Follow-up
+    ''' under it) is an event of the vendor with the other as its follow-up, each keyed by its schedule's ID; its Details
+    ''' (the dialog in View) show its date and monitor.
+    ''' </summary>
+    <Fact>
+    Public Sub AScheduledMonitoringVisitIsAnEventAndAFollowupOfTheVendor()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('316', 'Elm Market', '3')")
+        Dim agent = Instance.VendorServicesAgent()
+        Dim visit As New dsMonitoringVisit
+        visit.MONITORINGVISITSCHEDULE.AddMONITORINGVISITSCHEDULERow(0, 0, "316", 1, Date.Today.AddDays(7), EventsTypeEnum.ScheduleMonitoringVisit, Date.Today)
+        Dim eventId = agent.SaveScheduledMonitoringVisits(visit, "clinic1").MONITORINGVISITSCHEDULE(0).SCHEDULEID
+        visit = New dsMonitoringVisit
+        visit.MONITORINGVISITSCHEDULE.AddMONITORINGVISITSCHEDULERow(eventId, 0, "316", 2, Date.Today.AddDays(14), EventsTypeEnum.ScheduleMonitoringVisit, Date.Today)
+        Dim followupId = agent.SaveScheduledMonitoringVisits(visit, "clinic1").MONITORINGVISITSCHEDULE(0).SCHEDULEID
+
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("316"), GetType(VendorInfo)), VendorInfo)
+        Dim visitEvent = info.VendorEvents.Cast(Of VendorEvent)().Single(Function(e) e.EventId = eventId)
+        Assert.Equal(CInt(EventsTypeEnum.ScheduleMonitoringVisit), visitEvent.Type)
+        Assert.Equal(followupId, visitEvent.FollowupActivities(0).FollowUpActivityId)
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Using details As New WIC.Windows.Vendor.frmScheduleMonitoringVisit With {.FormMode = WIC.Windows.Common.FormModeTypeEnum.View, .ScheduleID = eventId, .TotalVendors = 1}
+            details.Show()
+            Assert.Equal(Date.Today.AddDays(7), CDate(CType(details.Controls.Find("uccDateOfVisit", True).Single(), WIC.Windows.Common.CalendarControl).Value))
+            Assert.Equal("Clara Clinic", details.Controls.Find("cboMonitoringResource", True).Single().Text)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' VF2: a monitoring visit with two violations found (frmMonitoringVisit, through a vendor agent of its own) is saved with
     ''' both, and the Event Log's violation alert check then reads their total points and both as occurrences of their class.
     ''' </summary>
