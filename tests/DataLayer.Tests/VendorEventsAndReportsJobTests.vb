@@ -117,4 +117,26 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("Birch Foods", summary.Cast(Of ViolationSummaryListItem)().Single(Function(i) i.VendorId = "548").VendorName)
     End Sub
 
+    ''' <summary>VF2 Event Log > Add Event > Approved Checks Adjusted Payment (064 frmChecksApprovedAdjustedPayAmount): the
+    ''' window opens with no error, its benefits grid on the starting row.</summary>
+    <Fact>
+    Public Sub TheAdjustedPaymentGridOpensOnItsStartingBenefitRow()
+        Dim boxes As Integer = 0
+        ' A message box the window shows is counted and closed, as the user would.
+        Using user As New System.Windows.Forms.Timer With {.Interval = 200}, form As New WIC.Windows.Vendor.frmChecksApprovedAdjustedPayAmount(Nothing) With {.Mode = WIC.Windows.Common.FormModeTypeEnum.Add}
+            AddHandler user.Tick, Sub()
+                                      For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToArray()
+                                          boxes += 1
+                                          box.Close()
+                                      Next
+                                  End Sub
+            user.Start()
+            form.Show()
+            Dim grid = CType(form.Controls.Find("ugChecksApproved", True).Single(), Infragistics.Win.UltraWinGrid.UltraGrid)
+
+            Assert.Equal(0, boxes)
+            Assert.Equal(1, grid.Rows.Count)
+        End Using
+    End Sub
+
 End Class

@@ -227,6 +227,8 @@ Namespace Infragistics.Win.UltraWinGrid
 
         ''' <summary>A new data source or member: InitializeLayout is raised again once it is bound.</summary>
         Private Sub MarkPending()
+            ' A DataSet bound with no DataMember is bound by its first table, as band 0.
+            If TypeOf DataSource Is DataSet AndAlso DataMember = "" AndAlso CType(DataSource, DataSet).Tables.Count > 0 Then DataMember = CType(DataSource, DataSet).Tables(0).TableName
             mRowCache.Clear()
             If DataSource IsNot mLayoutSource OrElse DataMember <> mLayoutMember Then mLayoutPending = True
         End Sub
@@ -241,6 +243,8 @@ Namespace Infragistics.Win.UltraWinGrid
 
         ''' <summary>After the data columns exist: positions, InitializeLayout once, InitializeRow for each row.</summary>
         Private Sub FinishBinding()
+            ' Bound as the DataSet itself, it has no columns yet: MarkPending binds its first table next.
+            If TypeOf DataSource Is DataSet AndAlso DataMember = "" AndAlso CType(DataSource, DataSet).Tables.Count > 0 Then Return
             Dim band As UltraGridBand = mLayout.FirstBand()
             If Not String.IsNullOrEmpty(DataMember) AndAlso (String.IsNullOrEmpty(band.Key) OrElse band.Key = "Band 0") Then band.Key = DataMember
             Dim ordered As List(Of UltraGridColumn) = band.Columns.Where(Function(c) c.mDgvColumn IsNot Nothing AndAlso c.Header.StoredVisiblePosition >= 0).OrderBy(Function(c) c.Header.StoredVisiblePosition).ToList()
