@@ -40,7 +40,8 @@ Public Class frmChecksApproved
             Me.Text = mFormTitle
             dgvChecks.Columns.Add(BenefitNumberColumn, BenefitNumberColumn)
             If mDenied Then
-                dgvChecks.Columns.Add(ReasonDeniedColumn, ReasonDeniedColumn)
+                ' The reason is saved as ReturnedCheck.ReasonDeniedCode, whose column (REASONDENIED) holds 3 characters.
+                dgvChecks.Columns.Add(New DataGridViewTextBoxColumn With {.Name = ReasonDeniedColumn, .HeaderText = ReasonDeniedColumn, .CellTemplate = New DataGridViewTextBoxCell With {.MaxInputLength = 3}})
             End If
             If IsViewOnly Then
                 Dim translator As New Translator

@@ -139,4 +139,18 @@ Public Class VendorEventsAndReportsJobTests
         End Using
     End Sub
 
+    ''' <summary>VF2 Event Log > Add Event > Not Approved Checks (036 frmChecksNotApproved): Reason Denied takes no more than
+    ''' the 3 characters its column (REASONDENIED) holds.</summary>
+    <Fact>
+    Public Sub AReasonDeniedTakesNoMoreThanItsColumnHolds()
+        Using form As New VendorFolder.frmChecksNotApproved(Nothing) With {.Mode = WIC.Windows.Common.FormModeTypeEnum.Add}
+            form.Show()
+            Dim grid = CType(form.Controls.Find("dgvChecks", True).Single(), System.Windows.Forms.DataGridView)
+            grid.CurrentCell = grid("Reason Denied", 0)
+
+            Assert.True(grid.BeginEdit(True))
+            Assert.Equal(3, CType(grid.EditingControl, System.Windows.Forms.TextBox).MaxLength)
+        End Using
+    End Sub
+
 End Class
