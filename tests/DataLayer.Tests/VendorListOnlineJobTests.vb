@@ -591,4 +591,17 @@ Public Class VendorListOnlineJobTests
         Assert.Equal("Renewal reminder", agent.GetCommunicationData(template.CommunicationTemplateID).Subject)
     End Sub
 
+    ''' <summary>VF Event Log, Add Event > SNAP Action (064 frmSnap): the action is saved online with its event, and the event
+    ''' comes back with the id that the Event Log lists it by and the action is saved under.</summary>
+    <Fact>
+    Public Sub ASnapActionSavedOnlineGivesBackItsEvent()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('481', 'Linden Market', '3')")
+        Dim snapEvent As New VendorEvent With {.VendorId = "481", .Type = 59, .Description = "SNAP Action", .UserId = "clinic1", .StartDate = Date.Today}
+        Dim snap As New VendorEventSNAP With {.VendorId = "481", .SNAPActionId = "2", .ActionDate = Date.Today, .EffectiveDate = Date.Today, .EffectiveEndDate = Date.Today, .AmountCollected = 100D, .Note = "Fine paid"}
+
+        Call New VendorServicesAgent().SaveVendorEventSNAP(snapEvent, snap)
+
+        Assert.Equal("Fine paid", mServices.NewCentralHelper().ExecuteScalar("SELECT NOTE FROM VENDORSNAP WHERE VENDORSNAPID = " & snapEvent.EventId & " AND VENDORID = '481'"))
+    End Sub
+
 End Class

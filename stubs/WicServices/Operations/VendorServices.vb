@@ -8,7 +8,8 @@
 ' the vendor's violations the Event Log's violation alert check reads (036 ctlEvents.CheckViolationAlert) and the settings
 ' of the UPC MAR calculation and its Recalculate (040 frmMARManagement, by 059's EBTMARVariables and EBTMAR), the MARs
 ' overridden (frmMAROverride, by EBTMAROverride and EBTMAR) and those waiting for approval (frmMARApproval, by EBTMARApproval).
-' A vendor's document with its image, by date added or by occurrence (064 ctlDocumentScanning, frmDocument).
+' A vendor's document with its image, by date added or by occurrence (064 ctlDocumentScanning, frmDocument). A SNAP action
+' saved, answering its event (064 frmSnap).
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -421,6 +422,13 @@ Namespace Global.WicServicesStandIn.Operations
                 investigator.ImportRow(row)
             Next
             Return investigator
+        End Function
+
+        ''' <summary>A SNAP action (064 frmSnap) saved by the vendor manager's SaveVendorEventSNAP, a Sub: answers the event saved,
+        ''' which 057's VendorInfo.SaveVendorEventSNAP reads back into its event.</summary>
+        Public Function SaveVendorEventSNAP(ByVal xmlVendorEvent As WIC.Vendor.VendorEvent, ByVal xmlVendorEventSNAP As WIC.Vendor.VendorEventSNAP) As WIC.Vendor.VendorEvent
+            Call New WIC.Vendor.VendorManager().SaveVendorEventSNAP(xmlVendorEvent, xmlVendorEventSNAP)
+            Return xmlVendorEvent
         End Function
 
     End Class
