@@ -216,6 +216,8 @@ Partial Public Class ctlEvents
                         Throw New Exception("Not An InvAudit")
                     End If
                 Case FormModeTypeEnum.Add
+                    ' frmInvAud creates a new audit, and saves it with its occurrences, in its Edit mode.
+                    inventoryAuditDialog.FormMode = FormModeTypeEnum.Edit
                     inventoryAuditDialog.TitleBar = SelectedItemType
                     inventoryAuditDialog.Stage = 0 ' Init: Prevent uninitialized variable.
                     Dim existingIncompleteTreeNode As WicTreeNode = Nothing

@@ -467,6 +467,8 @@ Public Class frmInvAud_Items
 
                 Case dgvCol.Selected
                     Col.HeaderText = "Include"
+                    ' Mono generates each column of a list that is no IBindingList read-only.
+                    Col.ReadOnly = False
                     ' The Include checkbox is shown first, ahead of the id and description.
                     Col.DisplayIndex = 0
                     Col.Width = 50

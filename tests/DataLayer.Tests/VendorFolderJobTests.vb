@@ -166,4 +166,49 @@ Public Class VendorFolderJobTests
         Assert.Equal("010", info.VendorAgencies.Cast(Of VendorAgency)().Single(Function(a) a.IsPrimaryAgency).AgencyId)
     End Sub
 
+    ''' <summary>VF3 (issue 79): an Inventory Audit - First Visit added to the Event Log opens on a new audit, which its Initial
+    ''' Inventory saves under a new Inventory Audit event of the vendor.</summary>
+    <Fact>
+    Public Sub AnInventoryAuditFirstVisitAddedIsSavedUnderItsEvent()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("UPDATE FOODDISTRIBUTIONITEM SET INCLUDEININVENTORYAUDIT = 'Y' WHERE DISTRIBUTIONITEMID IN (201, 202)")
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        Dim audits As Object = Nothing
+        Dim opened As Boolean = False
+        Using host As New DRALENIA.BPDS.Windows.Forms.Form, events As New VendorFolder.ctlEvents With {.VendorInfo = info},
+              user As New System.Windows.Forms.Timer With {.Interval = 300}
+            host.Controls.Add(events)
+            host.Show()
+            events.Initialize()
+            ' The user picks the event, opens Initial Inventory once, then cancels each window (closing any message box).
+            AddHandler user.Tick, Sub()
+                                      For Each window In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible).ToList()
+                                          Dim click = Sub(name As String) window.BeginInvoke(New Action(AddressOf CType(window.Controls.Find(name, True).Single(), System.Windows.Forms.Button).PerformClick))
+                                          Select Case window.GetType().Name
+                                              Case "frmEvents"
+                                                  CType(window.Controls.Find("LvwVendorEvents", True).Single(), System.Windows.Forms.ListView).Items.Cast(Of System.Windows.Forms.ListViewItem)().Single(Function(i) i.Text = "Inventory Audit - First Visit").Selected = True
+                                                  click("btnOK")
+                                              Case "frmInvAud"
+                                                  If Not opened Then
+                                                      opened = True
+                                                      click("btnEnter1stList")
+                                                  ElseIf Not System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Any(Function(f) f.Visible AndAlso f.GetType().Name = "frmInvAud_Entry") Then
+                                                      click("btnCancel")
+                                                  End If
+                                              Case "frmInvAud_Entry"
+                                                  audits = central.ExecuteScalar("SELECT COUNT(*) FROM InvAudit a JOIN EVENT e ON e.EVENTID = a.EventID WHERE e.VENDORID = '101' AND e.TYPE = 53 AND a.FirstVisit = 'Y'")
+                                                  click("btnCancel")
+                                              Case Else
+                                                  If window.GetType().Name.Contains("MessageBox") Then window.Close()
+                                          End Select
+                                      Next
+                                  End Sub
+            user.Start()
+            events.AddEvent()
+        End Using
+        Assert.Equal(1L, CLng(audits))
+    End Sub
+
 End Class
