@@ -60,7 +60,10 @@ skip:
 
         ' Swapping in a new cell drops the old value, so it was read into sInit first and is put
         ' back below.
+        Dim oOldCell As DataGridViewCell = dgv.Rows(iRow).Cells(dgvCols.Food_Name)
         dgv.Rows(iRow).Cells(dgvCols.Food_Name) = oComboCell
+        ' Mono's cell collection puts a cell set by name ahead of the old one rather than in its place.
+        If dgv.Rows(iRow).Cells.Count > dgv.Columns.Count Then dgv.Rows(iRow).Cells.Remove(oOldCell)
         If Not sInit Is Nothing Then
             oComboCell.Value = sInit
         End If
@@ -109,7 +112,10 @@ skip:
 
         ' Swapping in a new cell drops the old value, so it was read into sInit first and is put
         ' back below.
+        Dim oOldCell As DataGridViewCell = dgv.Rows(iRow).Cells(dgvCols.Food_Name)
         dgv.Rows(iRow).Cells(dgvCols.Food_Name) = oComboCell
+        ' Mono's cell collection puts a cell set by name ahead of the old one rather than in its place.
+        If dgv.Rows(iRow).Cells.Count > dgv.Columns.Count Then dgv.Rows(iRow).Cells.Remove(oOldCell)
         ' The row's own current value is never filtered out by the loop above, so it is still in
         ' Items and can be restored here.
         If Not sInit Is Nothing Then
