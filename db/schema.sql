@@ -8793,9 +8793,9 @@ CREATE TABLE InvAuditFI (
     PRIMARY KEY (InvAuditFIID)
 );
 
--- InvAuditInvoice: Mapping/InvAuditInvoiceMapping.vb
+-- InvAuditInvoice: Mapping/InvAuditInvoiceMapping.vb (InvAuditInvoiceID an Identity: a new line is given its number by the database)
 CREATE TABLE InvAuditInvoice (
-    InvAuditInvoiceID int NOT NULL,
+    InvAuditInvoiceID int IDENTITY(1,1) NOT NULL,
     InvAuditID int NULL,
     DistributionItemID int NULL,
     UPCCode varchar(20) NULL,
@@ -9338,9 +9338,9 @@ CREATE TABLE STORETYPE (
     PRIMARY KEY (STORETYPEID)
 );
 
--- TELEPHONECALL: Mapping/TelephoneCallMapping.vb (TELEPHONECALLID an AutoNumber, so an IDENTITY column)
+-- TELEPHONECALL: Mapping/TelephoneCallMapping.vb (TELEPHONECALLID the call's event or follow-up ID, given by the code)
 CREATE TABLE TELEPHONECALL (
-    TELEPHONECALLID int IDENTITY(1,1) NOT NULL,
+    TELEPHONECALLID int NOT NULL,
     VENDORID varchar(6) NULL,
     CALLDATE datetime NULL,
     COMMENTS varchar(4000) NULL,
@@ -9388,7 +9388,7 @@ CREATE TABLE TERMINATESTAMP (
 
 -- TRAININGATTENDED: Mapping/TrainingAttendedItemMapping.vb
 CREATE TABLE TRAININGATTENDED (
-    TRAININGID int IDENTITY(1,1) NOT NULL,
+    TRAININGID int NOT NULL,
     VENDORID varchar(6) NULL,
     TRAININGTYPE varchar(1) NULL,
     DATEATTENDED datetime NULL,
@@ -9402,9 +9402,9 @@ CREATE TABLE TRAININGATTENDED (
     PRIMARY KEY (TRAININGID)
 );
 
--- TRAININGSCHEDULED: Mapping/TrainingScheduledItemMapping.vb (TRAININGID an AutoNumber, so an IDENTITY column)
+-- TRAININGSCHEDULED: Mapping/TrainingScheduledItemMapping.vb (TRAININGID the training's event ID, given by the code)
 CREATE TABLE TRAININGSCHEDULED (
-    TRAININGID int IDENTITY(1,1) NOT NULL,
+    TRAININGID int NOT NULL,
     VENDORID varchar(6) NULL,
     TRAININGTYPE varchar(1) NULL,
     DATESCHEDULED datetime NULL,

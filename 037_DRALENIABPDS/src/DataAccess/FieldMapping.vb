@@ -156,7 +156,7 @@ Namespace DataAccess
             ftAutoIncrementOnInsert = 3
             AutoIncrement = ftAutoIncrementOnInsert
             DB_AutoIncrement = ftAutoIncrementOnInsert
-            AutoNumber = ftAutoIncrementOnInsert
+            AutoNumber = ftDefault
             Identity = ftAutoIncrementOnInsert
             PrimaryKeyAuto = ftAutoIncrementOnInsert
             AutoAssignOnInsert = ftAutoIncrementOnInsert
