@@ -214,7 +214,7 @@ Public Class frmCollection
                 ' The name is the dataset column name, and SetupSummaryGrid looks columns up by
                 ' it.
                 .Name = PropertyName
-                .Width = CInt(Width)
+                .Width = Math.Max(CInt(Width), .MinimumWidth)
                 .Visible = Visible
                 .SortMode = DataGridViewColumnSortMode.Automatic
                 If InputLen > 0 Then
@@ -242,7 +242,7 @@ Public Class frmCollection
                 .DataPropertyName = PropertyName
                 .HeaderText = Header
                 .Name = PropertyName
-                .Width = CInt(Width)
+                .Width = Math.Max(CInt(Width), .MinimumWidth)
                 .Visible = Visible
                 .SortMode = DataGridViewColumnSortMode.Automatic
                 .ThreeState = False

@@ -6,8 +6,8 @@ Public Class VendorCollectionMapping
     Inherits MappingBase
 
     ''' <summary>
-    ''' Maps collection checks received from vendors. CollectionID is the key and is tagged
-    ''' Identity.
+    ''' Maps collection checks received from vendors. CollectionID is the key, the follow-up's
+    ''' ID that SaveVendorCollection gives it.
     ''' </summary>
     Public Shared Function GetMappings() As FieldMappings
         Dim mapping As New FieldMappings
@@ -15,7 +15,7 @@ Public Class VendorCollectionMapping
         With mapping
             .TableName = "VENDORCOLLECTION"
 
-            .Add(New FieldMapping("CollectionID", "COLLECTIONID", True, "Int32", DataType.Decimal, 0, FieldMapping.FieldTypeEnum.Identity))
+            .Add(New FieldMapping("CollectionID", "COLLECTIONID", True, "Int32", DataType.Decimal, 0))
             .Add(New FieldMapping("VendorId", "VENDORID", False, "String", DataType.String, 6))
             .Add(New FieldMapping("MonitoringDate", "MONITORINGDATE", False, "Date", DataType.DateTime, 0))
             ' The check number is an Int32 held in a Decimal column, so leading zeros are not

@@ -29,7 +29,7 @@ Public Enum FormModeTypeEnum
     ActionEdit = fmtEdit
     Viewing = fmtView
     [ReadOnly] = fmtView
-    READ_ONLY = fmtView
+    READ_ONLY = fmtAdd
     Display = fmtView
     DisplayOnly = fmtView
     Inquire = fmtView

@@ -1,0 +1,133 @@
+Imports System.Windows.Forms
+Imports DRALENIA.BPDS.DataAccess
+Imports WIC.ServiceAgents
+Imports WIC.Vendor
+
+''' <summary>
+''' Issue 79: the VendorFolder Event Log's telephone calls, trainings, disqualification and collection (064 windows), saved
+''' online as their windows save them and read back as Details reads them: by the event's or follow-up's id.
+''' </summary>
+Public Class VendorEventDetailsJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    ''' <summary>VF2 Telephone Call > OK twice (frmTelephoneCall): each call is read back by its event's id.</summary>
+    <Fact>
+    Public Sub TwoTelephoneCallsAreReadBackByTheirEvents()
+        Dim first = SaveCall("Asked for price list"), second = SaveCall("Training reminder")
+
+        Assert.Equal("Asked for price list", ReadCall(first.EventId).Comments)
+        Assert.Equal("Training reminder", ReadCall(second.EventId).Comments)
+    End Sub
+
+    ''' <summary>VF2 Annual Training Scheduled > OK (frmScheduledTrainingDate): Details reads the training date by the event's id.</summary>
+    <Fact>
+    Public Sub AScheduledTrainingIsReadBackByItsEvent()
+        Dim request As String = String.Empty, saved As New VendorEvent, read As New TrainingScheduledItem
+        Call New Translator().toXML(New TrainingScheduledItem With {.TrainingType = CStr(TrainingTypeEnum.Training), .EventDate = Date.Today, .Description = "Annual Training Scheduled", .EventType = "40", .VendorId = "792", .ScheduledDate = #1/20/2027#}, request)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveScheduledTraining(request), saved)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetTrainingScheduledByEventID("792", saved.EventId), read)
+
+        Assert.Equal(#1/20/2027#, read.ScheduledDate)
+    End Sub
+
+    ''' <summary>VF2 Annual Training Attended under a scheduled training (frmTrainingAttendedDate): read back by its follow-up's id.</summary>
+    <Fact>
+    Public Sub AnAttendedTrainingIsReadBackByItsFollowup()
+        Dim request As String = String.Empty, saved As New FollowupActivity, read As New TrainingAttendedItem
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (7931, '793', '2026-12-01', 40)")
+        Call New Translator().toXML(New TrainingAttendedItem With {.IsEvent = True, .TrainingId = 7931, .AttendedDate = #12/10/2026#, .Attended = True, .TrainingType = 41, .VendorId = "793"}, request)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveTrainingAttended(request), saved)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetTrainingAttended(saved.FollowUpActivityId), read)
+
+        Assert.Equal(#12/10/2026#, read.AttendedDate)
+    End Sub
+
+    ''' <summary>VF2 Disqualification > OK with Days Disqualified 90 (frmDisqualification): the days are saved and read back.</summary>
+    <Fact>
+    Public Sub ADisqualificationKeepsItsDaysDisqualified()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('794', 'Pine Market', '3')")
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (7941, '794', '2026-12-01', 1)")
+        Dim request As String = String.Empty, saved As New EventFollowupObj, read As New TermDisqualification
+        Call New Translator().toXML(New TermDisqualification With {.TerminationDate = #12/15/2026#, .BankTermDate = #12/16/2026#, .Reason = "1", .DaysDisqualified = 90, .VendorId = "794"}, request)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveTermDisqualificationFollowup(Date.Today, 7941, True, request, True), saved)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetTermDisqualification(saved.FollowupActivity.FollowUpActivityId), read)
+
+        Assert.Equal(90, read.DaysDisqualified)
+    End Sub
+
+    ''' <summary>VF2 Collection under a Claim (frmCollection): the window opens with its summary and entry fields, OK saves
+    ''' the check under the follow-up's id, and Details shows it.</summary>
+    <Fact>
+    Public Sub ACollectionUnderAClaimIsSavedAndShown()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        Dim claimXml As String = String.Empty, claim As New VendorEvent, occurrence As Occurence = Nothing
+        Call New Translator().toXML(New VendorClaim With {.VendorID = "101", .ClaimDate = Date.Today, .ClaimAssessed = 250D, .StaffMember = "CLINIC1", .ClaimReason = "1", .Note = "Overcharge"}, claimXml)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveClaim(Date.Today, "Claim", claimXml), claim)
+        Dim info = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        Dim shown As Object = Nothing
+        Assert.Equal(0, BoxesClosed(Sub()
+                                        Using window As New WIC.Windows.Vendor.frmCollection(info, #1/1/2000#, #12/31/2099#, Nothing, claim)
+                                            window.Occurence = New FollowupActivity With {.VendorId = "101", .Type = FollowupActivitiesTypeEnum.Collection, .StartDate = Date.Today, .ParentID = claim.EventId, .ParentIsAnEvent = True}
+                                            window.Mode = WIC.Windows.Common.FormModeTypeEnum.Add
+                                            Assert.True(window.CheckPreConditionsOK())
+                                            window.Show()
+                                            For Each entry In {Tuple.Create("uccOriginalMonitoringDate", CObj(Date.Today)), Tuple.Create("umeCheckNumber", CObj("5521")), Tuple.Create("uccCheckDate", CObj(Date.Today)), Tuple.Create("umeCheckAmount", CObj(250D)), Tuple.Create("uccDateCheckReceived", CObj(Date.Today))}
+                                                CObj(Find(Of Control)(window, entry.Item1)).Value = entry.Item2
+                                            Next
+                                            Find(Of Button)(window, "btnOK").PerformClick()
+                                            occurrence = window.Occurence
+                                        End Using
+                                        Using details As New WIC.Windows.Vendor.frmCollection(info, #1/1/2000#, #12/31/2099#, Nothing, claim)
+                                            details.Occurence = occurrence
+                                            details.Mode = WIC.Windows.Common.FormModeTypeEnum.ViewMode
+                                            details.Show()
+                                            shown = CObj(Find(Of Control)(details, "umeCheckNumber")).Value
+                                        End Using
+                                    End Sub))
+        Assert.Equal("5521", CStr(shown))
+        Assert.Equal(250D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT CHECKAMOUNT FROM VENDORCOLLECTION WHERE COLLECTIONID = " & occurrence.OccurenceID)))
+    End Sub
+
+    Private Shared Function SaveCall(comments As String) As VendorEvent
+        Dim request As String = String.Empty, saved As New VendorEvent
+        Call New Translator().toXML(New TelephoneCall With {.VendorId = "791", .CallDate = Date.Today, .Comments = comments, .UserID = "clinic1", .Type = "1"}, request)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveTelephoneCallEvent(Date.Today, "Telephone Call", request), saved)
+        Return saved
+    End Function
+
+    Private Shared Function ReadCall(eventId As Integer) As TelephoneCall
+        Dim read As New TelephoneCall
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetTelephoneCall(eventId), read)
+        Return read
+    End Function
+
+    Private Shared Function Find(Of T As Control)(form As Form, name As String) As T
+        Return CType(form.Controls.Find(name, True).Single(), T)
+    End Function
+
+    ''' <summary>Runs a window's job, closing each message box it shows (as its user would); gives how many there were.</summary>
+    Private Shared Function BoxesClosed(job As Action) As Integer
+        Dim boxes As Integer = 0
+        Using user As New Timer With {.Interval = 200}
+            AddHandler user.Tick, Sub()
+                                      For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToArray()
+                                          boxes += 1
+                                          box.Close()
+                                      Next
+                                  End Sub
+            user.Start()
+            job()
+        End Using
+        Return boxes
+    End Function
+
+End Class
