@@ -8743,9 +8743,9 @@ CREATE TABLE INTERVIEWEDREP (
     PRIMARY KEY (INTERVIEWEDREPID, MONITORINGVISITID)
 );
 
--- InvAudit: Mapping/InvAuditMapping.vb
+-- InvAudit: Mapping/InvAuditMapping.vb (InvAuditID an Identity: a new row is given its number by the database)
 CREATE TABLE InvAudit (
-    InvAuditID int NOT NULL,
+    InvAuditID int IDENTITY(1,1) NOT NULL,
     FirstVisit varchar(1) NULL,
     UserId varchar(20) NULL,
     AuditDate datetime NULL,
@@ -8764,9 +8764,9 @@ CREATE TABLE InvAudit (
     PRIMARY KEY (InvAuditID)
 );
 
--- InvAuditEntry: Mapping/InvAuditEntryMapping.vb
+-- InvAuditEntry: Mapping/InvAuditEntryMapping.vb (InvAuditEntryID an Identity: a new row is given its number by the database)
 CREATE TABLE InvAuditEntry (
-    InvAuditEntryID int NOT NULL,
+    InvAuditEntryID int IDENTITY(1,1) NOT NULL,
     InvAuditID int NULL,
     DistributionItemID int NULL,
     UPCCode varchar(20) NULL,
@@ -8780,9 +8780,9 @@ CREATE TABLE InvAuditEntry (
     PRIMARY KEY (InvAuditEntryID)
 );
 
--- InvAuditFI: Mapping/InvAuditFIMapping.vb
+-- InvAuditFI: Mapping/InvAuditFIMapping.vb (InvAuditFIID an Identity: a new row is given its number by the database)
 CREATE TABLE InvAuditFI (
-    InvAuditFIID int NOT NULL,
+    InvAuditFIID int IDENTITY(1,1) NOT NULL,
     InvAuditID int NULL,
     SerialNo varchar(8) NULL,
     RecType int NULL,

@@ -467,13 +467,13 @@ Partial Public Class frmInvAud_Entry
         Try
 
             mChangesOccurred = False
-            SaveChanges()
-            ' This flag is set only after SaveChanges returns. SaveChanges sets DialogResult = OK,
-            ' which closes the modal form once this handler finishes, so FormClosing already sees
-            ' the flag and skips the prompt. If the save throws, the flag stays False and the form
-            ' stays open.
+            ' The flag is set before SaveChanges sets DialogResult = OK, which under Mono raises
+            ' FormClosing at once, so FormClosing sees it and does not ask to save again. If the
+            ' save throws, the flag goes back to False and the form stays open.
             mSaveClicked = True
+            SaveChanges()
         Catch exp As Exception
+            mSaveClicked = False
             HandleException(exp, Me.Text)
         End Try
     End Sub

@@ -13,7 +13,7 @@ Public Class InvAuditEntryMapping
 
 	With mappings
 		.TableName = "InvAuditEntry"
-		.Add(New FieldMapping("InvAuditEntryID", "InvAuditEntryID", True, "Int32", DataType.Int, 0, FieldMapping.FieldTypeEnum.PrimaryKey))
+		.Add(New FieldMapping("InvAuditEntryID", "InvAuditEntryID", True, "Int32", DataType.Int, 0, FieldMapping.FieldTypeEnum.Identity))
 		' InvAuditID ties the entry to its InvAudit row but carries no parent-link tag.
 		.Add(New FieldMapping("InvAuditID", "InvAuditID", False, "Int32", DataType.Int, 0))
 		.Add(New FieldMapping("DistributionItemID", "DistributionItemID", False, "Int32", DataType.Int, 0))

@@ -13,7 +13,7 @@ Public Class InvAuditFIMapping
 
 	With mappings
 		.TableName = "InvAuditFI"
-		.Add(New FieldMapping("InvAuditFIID", "InvAuditFIID", True, "Int32", DataType.Int, 0, FieldMapping.FieldTypeEnum.PrimaryKey))
+		.Add(New FieldMapping("InvAuditFIID", "InvAuditFIID", True, "Int32", DataType.Int, 0, FieldMapping.FieldTypeEnum.Identity))
 		' As in InvAuditEntry, the link to InvAudit carries no parent-link tag.
 		.Add(New FieldMapping("InvAuditID", "InvAuditID", False, "Int32", DataType.Int, 0))
 		' Serial numbers are limited to 8 characters by the column width.

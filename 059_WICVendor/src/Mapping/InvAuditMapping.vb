@@ -14,7 +14,7 @@ Public Class InvAuditMapping
 
 	With mappings
 		.TableName = "InvAudit"
-		.Add(New FieldMapping("InvAuditID", "InvAuditID", True, "Int32", DataType.Int, 0, FieldMapping.FieldTypeEnum.PrimaryKey))
+		.Add(New FieldMapping("InvAuditID", "InvAuditID", True, "Int32", DataType.Int, 0, FieldMapping.FieldTypeEnum.Identity))
         	' FirstVisit and UseUPC hold one-character flags as String properties, not Boolean
         	' ones.
         	.Add(New FieldMapping("FirstVisit", "FirstVisit", False, "String", DataType.NVarChar, 1))
