@@ -118,7 +118,7 @@ Public Class VendorEventsAndReportsJobTests
     End Sub
 
     ''' <summary>VF2 Event Log > Add Event > Approved Checks Adjusted Payment (064 frmChecksApprovedAdjustedPayAmount): the
-    ''' window opens with no error, its benefits grid on the starting row.</summary>
+    ''' window opens with no error, its benefits grid on the starting row; two benefits typed into it are its two rows.</summary>
     <Fact>
     Public Sub TheAdjustedPaymentGridOpensOnItsStartingBenefitRow()
         Dim boxes As Integer = 0
@@ -136,6 +136,22 @@ Public Class VendorEventsAndReportsJobTests
 
             Assert.Equal(0, boxes)
             Assert.Equal(1, grid.Rows.Count)
+
+            ' Two benefits typed into the grid (a key typed shows its add-row), the second into the new row below the first,
+            ' are its two rows.
+            Dim cells As System.Windows.Forms.DataGridView = grid
+            For Each benefit In {New Object() {"60000011", "12/01/2026", "20.00", "18.50"}, New Object() {"60000012", "12/01/2026", "10.00", "9.50"}}
+                Dim y As Integer = If(cells.NewRowIndex < 0, 0, cells.NewRowIndex)
+                For i = 0 To 3
+                    cells.CurrentCell = cells(i, y)
+                    y = cells.CurrentCellAddress.Y
+                    cells.BeginEdit(True)
+                    cells.EditingControl.Text = CStr(benefit(i))
+                    cells.EndEdit()
+                    grid.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.Yes
+                Next
+            Next
+            Assert.Equal(2, grid.Rows.Count)
         End Using
     End Sub
 

@@ -537,6 +537,20 @@ Namespace Infragistics.Win.UltraWinGrid
             End If
         End Sub
 
+        ''' <summary>Entering the new row adds one row, as the add-row does: Mono adds it to the list, moves to it and
+        ''' takes it for the new row again (one row more each time), and the row it added is ended here.</summary>
+        Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+            If mAddingRow Then Return
+            mAddingRow = True
+            Try
+                MyBase.OnUserAddedRow(e)
+                CommitPending()
+            Finally
+                mAddingRow = False
+            End Try
+        End Sub
+        Private mAddingRow As Boolean
+
         Protected Overrides Sub OnUserDeletingRow(ByVal e As DataGridViewRowCancelEventArgs)
             MyBase.OnUserDeletingRow(e)
             If e.Cancel Then Return
