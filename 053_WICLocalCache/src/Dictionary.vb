@@ -656,7 +656,7 @@ Public Class Dictionary
         SearchCriterion = dcVendorViolationReportCriterion
         SecurityQuestion = dcSecurityQuestions
         SessionType = dcSpecialTrainingType
-        TelephoneCallType = dcContactType
+        TelephoneCallType = dcVendorPhoneType
         VendorCorrectiveActionTypes = dcVendorComplianceViolationCorrectiveAction
         VendorSnapActions = dcSnapAction
         VendorStatus = dcVendorListStatus

@@ -17,13 +17,15 @@ Public Class VendorEventDetailsJobTests
         mServices.WorkOnlineAs("clinic1", "Clinic123!")
     End Sub
 
-    ''' <summary>VF2 Telephone Call > OK twice (frmTelephoneCall): each call is read back by its event's id.</summary>
+    ''' <summary>VF2 Telephone Call > OK twice (frmTelephoneCall): each call, with a Call Type of its list, is read back by its event's id.</summary>
     <Fact>
     Public Sub TwoTelephoneCallsAreReadBackByTheirEvents()
-        Dim first = SaveCall("Asked for price list"), second = SaveCall("Training reminder")
+        Dim callType = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.TelephoneCallType, True, False).Cast(Of WIC.LocalCache.DictionaryListItem)().Last().ExternalID
+        Dim first = SaveCall("Asked for price list", callType), second = SaveCall("Training reminder", callType)
 
         Assert.Equal("Asked for price list", ReadCall(first.EventId).Comments)
         Assert.Equal("Training reminder", ReadCall(second.EventId).Comments)
+        Assert.Equal(callType, ReadCall(second.EventId).Type)
     End Sub
 
     ''' <summary>VF2 Annual Training Scheduled > OK (frmScheduledTrainingDate): Details reads the training date by the event's id.</summary>
@@ -97,9 +99,9 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal(250D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT CHECKAMOUNT FROM VENDORCOLLECTION WHERE COLLECTIONID = " & occurrence.OccurenceID)))
     End Sub
 
-    Private Shared Function SaveCall(comments As String) As VendorEvent
+    Private Shared Function SaveCall(comments As String, callType As String) As VendorEvent
         Dim request As String = String.Empty, saved As New VendorEvent
-        Call New Translator().toXML(New TelephoneCall With {.VendorId = "791", .CallDate = Date.Today, .Comments = comments, .UserID = "clinic1", .Type = "1"}, request)
+        Call New Translator().toXML(New TelephoneCall With {.VendorId = "791", .CallDate = Date.Today, .Comments = comments, .UserID = "clinic1", .Type = callType}, request)
         Call New Translator().fromXML(ServiceInstance.VendorServices().SaveTelephoneCallEvent(Date.Today, "Telephone Call", request), saved)
         Return saved
     End Function
