@@ -85,7 +85,7 @@ Public Class VendorListJobTests
     Public Sub ATrainingScheduledIsFoundByItsTypeAndDate()
         Dim helper = mServer.NewHelper()
         helper.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('000221', 'Training Grocery', '3')")
-        helper.ExecuteNonQuery("INSERT INTO TRAININGSCHEDULED (VENDORID, TRAININGTYPE, DATESCHEDULED) VALUES ('000221', '1', '2031-03-03')")
+        helper.ExecuteNonQuery("INSERT INTO TRAININGSCHEDULED (TRAININGID, VENDORID, TRAININGTYPE, DATESCHEDULED) VALUES (9221, '000221', '1', '2031-03-03')")
 
         Dim found = New WIC.Vendor.VendorManager().GetTrainingScheduledListItems("1", #3/3/2031#)
 
