@@ -1394,35 +1394,41 @@ INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('StampNumber');
 INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('PhysicalAddress');
 INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('PhysicalCity');
 INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('PhysicalZipCode');
--- VENDOR, Address, Contact and their cross references: three enrolled vendors of Capital City (the vendor list's search,
--- the vendor folder), each with its physical address and its owner; the keys handed out next follow them (SEQNUMBERS).
+-- VENDOR, Address, Contact and their cross references: three enrolled vendors of Capital City and an applicant that the
+-- online application left (the vendor list's search, the vendor folder), each with its physical address and its owner; the keys handed out next follow them (SEQNUMBERS).
 INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('101', 'Corner Grocery', '1001', '3', 2, 1, '001', '5555550201', '2', 'N', '2024-01-01', 'Y', 'Y', 'Y');
 INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('102', 'Main Street Market', '1002', '3', 1, 1, '001', '5555550202', '2', 'N', '2024-01-01', 'Y', 'Y', 'Y');
 INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('103', 'Capital Pharmacy', '1003', '3', 2, 2, '001', '5555550203', '2', 'N', '2024-01-01', 'Y', 'Y', 'Y');
+INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('104', 'Riverside Foods', NULL, '1', 1, 1, '001', '5555550204', '2', 'N', NULL, 'Y', 'Y', 'Y');
 INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (1, '20 Main Street', 'Capital City', 'ZZ', '99002', '0001', '001');
 INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (2, '45 Main Street', 'Capital City', 'ZZ', '99002', '0001', '001');
 INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (3, '3 State Street', 'Capital City', 'ZZ', '99001', '0001', '001');
+INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (4, '8 River Road', 'Capital City', 'ZZ', '99002', '0001', '001');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (1, 'VENDOR', '101', 1, 'Phys', 'Y');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (2, 'VENDOR', '102', 2, 'Phys', 'Y');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (3, 'VENDOR', '103', 3, 'Phys', 'Y');
+INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (4, 'VENDOR', '104', 4, 'Phys', 'Y');
 -- A vendor's physical ZIP code as the rebate invoice reads it (049 SupplierRebateInvoiceData: VENDOR.PhysicalZipCode).
 UPDATE VENDOR SET PhysicalZipCode = (SELECT A.ZIPCode FROM AddressCrossRef X JOIN Address A ON A.AddressID = X.AddressID WHERE X.TableName = 'VENDOR' AND X.TableKey = VENDOR.VENDORID AND X.AddressType = 'Phys');
 INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (1, 'Carl', 'Corner', '5555550211');
 INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (2, 'Mary', 'Main', '5555550212');
 INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (3, 'Paul', 'Pharma', '5555550213');
+INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (4, 'Rita', 'River', '5555550214');
 INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active, PercentageOfType, DateAssociated, DateDisassociated) VALUES (1, 'VENDOR', 101, 1, 'Owner', 'Y', 100, '2024-01-01', '1900-01-01');
 INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active, PercentageOfType, DateAssociated, DateDisassociated) VALUES (2, 'VENDOR', 102, 2, 'Owner', 'Y', 100, '2024-01-01', '1900-01-01');
 INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active, PercentageOfType, DateAssociated, DateDisassociated) VALUES (3, 'VENDOR', 103, 3, 'Owner', 'Y', 100, '2024-01-01', '1900-01-01');
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Address', 3);
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('AddressCrossRef', 3);
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Contact', 3);
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ContactCrossRef', 3);
+INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active, PercentageOfType, DateAssociated, DateDisassociated) VALUES (4, 'VENDOR', 104, 4, 'Owner', 'Y', 100, '2026-11-02', '1900-01-01');
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Address', 4);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('AddressCrossRef', 4);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Contact', 4);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ContactCrossRef', 4);
 -- EVENT: each vendor's Applicant event (type 1), which the program writes with every vendor it makes (059
 -- VendorManager.CreateApplicant); the folder's Event Log builds its period nodes from a vendor's events (064 VendorTreeLoader).
 INSERT INTO EVENT (EVENTID, VENDORID, UPDATERECORD, DESCRIPTION, STARTDATE, TYPE, SANCTIONPOINTS, USERID, ACTIONDATE) VALUES (1, '101', 'N', 'Applicant', '2023-12-01', 1, 0, 'clinic1', '2023-12-01');
 INSERT INTO EVENT (EVENTID, VENDORID, UPDATERECORD, DESCRIPTION, STARTDATE, TYPE, SANCTIONPOINTS, USERID, ACTIONDATE) VALUES (2, '102', 'N', 'Applicant', '2023-12-01', 1, 0, 'clinic1', '2023-12-01');
 INSERT INTO EVENT (EVENTID, VENDORID, UPDATERECORD, DESCRIPTION, STARTDATE, TYPE, SANCTIONPOINTS, USERID, ACTIONDATE) VALUES (3, '103', 'N', 'Applicant', '2023-12-01', 1, 0, 'clinic1', '2023-12-01');
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('EventFollowUp', 3);
+INSERT INTO EVENT (EVENTID, VENDORID, UPDATERECORD, DESCRIPTION, STARTDATE, TYPE, SANCTIONPOINTS, USERID, ACTIONDATE) VALUES (4, '104', 'N', 'Applicant', '2026-11-02', 1, 0, 'clinic1', '2026-11-02');
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('EventFollowUp', 4);
 -- VF3, VF4 what programs outside this tree leave in the central database for the shipped vendors. The vendors' online
 -- price survey (a web application): two price lists each of Corner Grocery and Capital Pharmacy (peer group 2), of the
 -- first of the month two and eight months before the database's making, with their survey prices of the milk, cereal
@@ -1577,7 +1583,7 @@ INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('REBATESUPPLIER', 1);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Location', 3);
 -- The last key handed out (GetNextValue) of each other table whose rows ship above with their keys: an education
 -- topic's class type, a corporate parent, a permission ... added in the windows takes the next key after them.
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ClassType', 1), ('CorporateParent', 1), ('ComplaintType', 2), ('OtherOwnershipStructure', 1), ('VendorID', 103);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ClassType', 1), ('CorporateParent', 1), ('ComplaintType', 2), ('OtherOwnershipStructure', 1), ('VendorID', 104);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Feature', 892), ('Permission', 10892), ('HealthFacility', 2), ('MedicalHome', 2), ('REBATESCHEDULE', 1);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Manufacturer', 901), ('ManufacturerBrand', 901), ('ManufacturerBrandType', 902), ('Product', 902), ('Inventory', 902), ('InventoryLocation', 2);
 -- The vendors' size as their applications give it (annual food and WIC sales, checkout registers, square footage): Reassess

@@ -9888,6 +9888,20 @@ CREATE TABLE VENDORSTAMPHISTORY (
     PRIMARY KEY (VENDORSTAMPHISTORYID)
 );
 
+-- VENDORWAITINGLIST: a vendor's Waiting List follow-ups and the status each found (059 VendorManager.SaveWaitingList,
+-- VendorManagerBase.DeleteVendorWaitList)
+CREATE TABLE VENDORWAITINGLIST (
+    WAITINGLISTID int NOT NULL,
+    VENDORID varchar(6) NULL,
+    WAITINGLISTDATE datetime NULL,
+    PRIORSTATUS varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (WAITINGLISTID)
+);
+
 -- VIOLATION: Mapping/ViolationMapping.vb
 CREATE TABLE VIOLATION (
     VIOLATIONID int NOT NULL,

@@ -99,6 +99,19 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal(250D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT CHECKAMOUNT FROM VENDORCOLLECTION WHERE COLLECTIONID = " & occurrence.OccurenceID)))
     End Sub
 
+    ''' <summary>VF2 Waiting List on an applicant (ctlEvents): the follow-up keeps the prior status, the vendor is put on the Waiting List.</summary>
+    <Fact>
+    Public Sub AWaitingListKeepsTheApplicantsPriorStatus()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('796', 'Birch Market', '1')")
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (7961, '796', '2026-12-01', 1)")
+        Dim saved As New FollowupActivity
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveWaitingList(Date.Today, 7961, True, "796"), saved)
+
+        Assert.Equal("1", CStr(central.ExecuteScalar("SELECT PRIORSTATUS FROM VENDORWAITINGLIST WHERE WAITINGLISTID = " & saved.FollowUpActivityId)))
+        Assert.Equal("2", CStr(central.ExecuteScalar("SELECT CURRENTSTATUS FROM VENDOR WHERE VENDORID = '796'")))
+    End Sub
+
     Private Shared Function SaveCall(comments As String, callType As String) As VendorEvent
         Dim request As String = String.Empty, saved As New VendorEvent
         Call New Translator().toXML(New TelephoneCall With {.VendorId = "791", .CallDate = Date.Today, .Comments = comments, .UserID = "clinic1", .Type = callType}, request)
