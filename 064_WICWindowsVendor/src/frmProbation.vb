@@ -201,7 +201,6 @@ Public Class frmProbation
                 .Location = lstProbationReasons.Location
                 .ReadOnly = True
                 .BindingContext = New BindingContext
-                .DataSource = Reasons
                 .TableStyles.Add(TableStyle)
                 .Mode = Common.SelectionMode.Normal
                 .CaptionVisible = False
@@ -227,6 +226,7 @@ Public Class frmProbation
             ' The grid joins the same group box as the hidden list, so the copied Location and
             ' Size line up with it.
             grpReasons.Controls.Add(DataGrid1)
+            DataGrid1.DataSource = Reasons
             DataGrid1.Visible = True
 
         Catch ex As Exception

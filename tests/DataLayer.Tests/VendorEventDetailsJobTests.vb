@@ -99,6 +99,27 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal(250D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT CHECKAMOUNT FROM VENDORCOLLECTION WHERE COLLECTIONID = " & occurrence.OccurenceID)))
     End Sub
 
+    ''' <summary>VF2 Probation > OK with two reasons (frmProbation), then Details: the reasons grid lists both.</summary>
+    <Fact>
+    Public Sub AProbationsDetailsListItsReasons()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('795', 'Elm Market', '3')")
+        Dim request As String = String.Empty, saved As New FollowupActivity, rows As Integer = -1
+        Dim probation As New Probation With {.VendorId = "795", .StartDate = Date.Today, .EndDate = #6/17/2027#, .Reasons = New ProbationReasons}
+        probation.Reasons.Add(New ProbationReason With {.VendorId = "795", .ReasonCode = "1"})
+        probation.Reasons.Add(New ProbationReason With {.VendorId = "795", .ReasonCode = "2"})
+        Call New Translator().toXML(probation, request)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveProbation(Date.Today, 0, True, request), saved)
+        Dim info = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("795"), GetType(VendorInfo)), VendorInfo)
+        Using details As New WIC.Windows.Vendor.frmProbation(info)
+            details.Occurence = saved
+            details.Mode = WIC.Windows.Common.FormModeTypeEnum.ViewMode
+            details.Show()
+            rows = details.Controls.Find("grpReasons", True).Single().Controls.OfType(Of DataGrid)().Single().VisibleRowCount
+        End Using
+        Assert.Equal(2, rows)
+    End Sub
+
     ''' <summary>VF2 Waiting List on an applicant (ctlEvents): the follow-up keeps the prior status, the vendor is put on the Waiting List.</summary>
     <Fact>
     Public Sub AWaitingListKeepsTheApplicantsPriorStatus()
