@@ -120,7 +120,7 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal(2, rows)
     End Sub
 
-    ''' <summary>VF2 Waiting List on an applicant (ctlEvents): the follow-up keeps the prior status, the vendor is put on the Waiting List.</summary>
+    ''' <summary>VF2 Waiting List on an applicant (ctlEvents): the follow-up keeps the prior status, the vendor is put on the Waiting List; Delete puts it back.</summary>
     <Fact>
     Public Sub AWaitingListKeepsTheApplicantsPriorStatus()
         Dim central = mServices.NewCentralHelper()
@@ -131,6 +131,8 @@ Public Class VendorEventDetailsJobTests
 
         Assert.Equal("1", CStr(central.ExecuteScalar("SELECT PRIORSTATUS FROM VENDORWAITINGLIST WHERE WAITINGLISTID = " & saved.FollowUpActivityId)))
         Assert.Equal("2", CStr(central.ExecuteScalar("SELECT CURRENTSTATUS FROM VENDOR WHERE VENDORID = '796'")))
+        ServiceInstance.VendorServices().DeleteEventFollowup(saved.FollowUpActivityId, False, True, 7961)
+        Assert.Equal("1", CStr(central.ExecuteScalar("SELECT CURRENTSTATUS FROM VENDOR WHERE VENDORID = '796'")))
     End Sub
 
     Private Shared Function SaveCall(comments As String, callType As String) As VendorEvent
