@@ -16,7 +16,7 @@ Public Enum TreeNodeTypeEnum
     [Event] = tntEvent
     VendorEvent = tntEvent
     InterventionGeneric = tntEvent
-    Activity = tntFollowupActivity
+    Activity = tntEvent
     VendorActivity = tntFollowupActivity
     CreateEvent = tntFollowupActivity
     InvoiceSummary = -1

@@ -550,7 +550,7 @@ Public Class WicTreeView
                     DeleteNode(CType(nd.Nodes(indx), WicTreeNode))
                 Next
                 nd.NodeInfo.SanctionPoints = 0
-                Me.Nodes.Remove(nd)
+                nd.Remove()
                 If TypeOf nd.NodeInfo.Occurence Is VendorEvent Then
 
                     If Me.mVendorEvents.Contains(nd.NodeInfo.Occurence) Then

@@ -99,6 +99,30 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal(250D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT CHECKAMOUNT FROM VENDORCOLLECTION WHERE COLLECTIONID = " & occurrence.OccurenceID)))
     End Sub
 
+    ''' <summary>Issue 83, VF2 Delete > Yes on an Inventory Audit first visit (its second visit below it), a Scheduled Monitoring
+    ''' Visit, a Document and a Compliance Investigation: each event goes with its follow-ups and its type's rows.</summary>
+    <Fact>
+    Public Sub EventsDeletedTakeTheirFollowupsAndTheirTypesRows()
+        Dim central = mServices.NewCentralHelper()
+        For Each statement In {"INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (8301, '830', '2026-12-01', 53), (8303, '830', '2026-12-01', 55), (8304, '830', '2026-12-01', 57), (8305, '830', '2026-12-01', 68)",
+                         "INSERT INTO FOLLOWUPACTIVITY (FOLLOWUPACTIVITYID, VENDORID, STARTDATE, TYPE) VALUES (8302, '830', '2026-12-02', 53)",
+                         "INSERT INTO EVENTRELATIONSHIP (EVENTID, FOLLOWUPACTIVITYID) VALUES (8301, 8302)",
+                         "INSERT INTO InvAudit (FirstVisit, EventID, VENDORID) VALUES ('Y', 8301, '830'), ('N', 8302, '830')",
+                         "INSERT INTO InvAuditEntry (InvAuditID, DistributionItemID, ShelfCnt) SELECT InvAuditID, 201, 5 FROM InvAudit WHERE VENDORID = '830'",
+                         "INSERT INTO MONITORINGVISITSCHEDULE (SCHEDULEID, VENDORID, EVENTTYPEID) VALUES (8303, '830', 55)",
+                         "INSERT INTO VENDORIMAGE (VendorId, ADDEDDTTM, OCCURENCEID) VALUES ('830', '2026-12-01 10:00:00', 8304)",
+                         "INSERT INTO VendorInvestigation (VendorInvestigationID, VendorID) VALUES (8305, '830')",
+                         "INSERT INTO VendorInvestigationReferrals (VendorInvestigationID, ReferredTo) VALUES (8305, 'State police')"}
+            central.ExecuteNonQuery(statement)
+        Next
+
+        For Each eventId In {8301, 8303, 8304, 8305}
+            Instance.VendorServicesAgent.DeleteEventFollowup(eventId, True, True, 0)
+        Next
+
+        Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT (SELECT COUNT(*) FROM EVENT WHERE VENDORID = '830') + (SELECT COUNT(*) FROM FOLLOWUPACTIVITY WHERE VENDORID = '830') + (SELECT COUNT(*) FROM EVENTRELATIONSHIP WHERE EVENTID = 8301) + (SELECT COUNT(*) FROM InvAudit WHERE VENDORID = '830') + (SELECT COUNT(*) FROM InvAuditEntry WHERE DistributionItemID = 201 AND ShelfCnt = 5) + (SELECT COUNT(*) FROM MONITORINGVISITSCHEDULE WHERE VENDORID = '830') + (SELECT COUNT(*) FROM VENDORIMAGE WHERE VendorId = '830') + (SELECT COUNT(*) FROM VendorInvestigation WHERE VendorID = '830') + (SELECT COUNT(*) FROM VendorInvestigationReferrals WHERE VendorInvestigationID = 8305)")))
+    End Sub
+
     Private Shared Function SaveCall(comments As String, callType As String) As VendorEvent
         Dim request As String = String.Empty, saved As New VendorEvent
         Call New Translator().toXML(New TelephoneCall With {.VendorId = "791", .CallDate = Date.Today, .Comments = comments, .UserID = "clinic1", .Type = callType}, request)
