@@ -9785,6 +9785,22 @@ CREATE TABLE VENDORPRICELIST (
     PRIMARY KEY (VENDORID, PRICELISTDATE)
 );
 
+-- VENDORUPCPRICE: a vendor's price of each authorized UPC on its price list (059 VendorManager.4
+-- SaveOnlineUPCPriceSurveyResponses, VendorManager.5, VendorManager.7 GetVendorUpcPriceLists); 050
+-- FoodInstrumentsManager.DeleteUPC refuses to delete a UPC that a row here names.
+CREATE TABLE VENDORUPCPRICE (
+    VENDORID varchar(6) NOT NULL,
+    PRICELISTDATE datetime NOT NULL,
+    UPCCD varchar(20) NOT NULL,
+    VENDORPRICE decimal(18,2) NULL,
+    CURRENTPRICE varchar(1) NULL,
+    CREATEUSERID varchar(20) NULL,
+    CREATEDTTM datetime NULL,
+    MODIFYUSERID varchar(20) NULL,
+    MODIFYDTTM datetime NULL,
+    PRIMARY KEY (VENDORID, PRICELISTDATE, UPCCD)
+);
+
 -- v_CostContainmentFoodItems: 059 VendorManager.GetCostContainmentFoodItems (064 frmCostContainmentVerification, the
 -- Cost Containment follow-up of the vendor folder's Event Log): each of a vendor's price lists against each peer group's
 -- food items (PEERGROUPFOODITEM), with the item's description, the peer group's average price, the vendor's price on

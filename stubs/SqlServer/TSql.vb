@@ -1163,6 +1163,12 @@ Friend Module TSql
                     L.InsertRange(f, {New Tok(TK.Num, "0"), New Tok(TK.Op, "+")})
                     If f < k Then k += 2
                 End If
+                ' a number made by CONVERT/CAST compared with a text literal (convert(bigint,UpcCD) = '11110000903'): the
+                ' literal is made a number, as T-SQL does
+                If L(rs).Kind = TK.Str AndAlso IsOperandEnd(L(le)) AndAlso L(OperandStart(L, le)).Isw("TSQL_CONVERT") AndAlso
+                        System.Text.RegularExpressions.Regex.IsMatch(L(NextSig(L, NextSig(L, OperandStart(L, le)))).Text, "^'\s*(big|small|tiny)?int", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+                    L.InsertRange(rs, {New Tok(TK.Num, "0"), New Tok(TK.Op, "+")})
+                End If
             End If
             k += 1
         End While

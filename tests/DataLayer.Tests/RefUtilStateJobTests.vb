@@ -62,6 +62,22 @@ Public Class RefUtilStateJobTests
     End Sub
 
     <Fact>
+    Public Sub AUPCIsDeletedAndAUPCAVendorPricesIsRefused()
+        ' U1 UPC List > Delete: a UPC goes with its APL types; one a vendor's price list names is refused (UPCSURVEYED).
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO EbtAuthorizedUpc (UPCCD, STATECD) VALUES ('11110000903', 'ZZ'), ('11110000910', 'ZZ')")
+        central.ExecuteNonQuery("INSERT INTO EBTUPCAPLTYPE (UPCCD, STATECD, APLTYPE) VALUES ('11110000910', 'ZZ', 1)")
+        central.ExecuteNonQuery("INSERT INTO VENDORUPCPRICE (VENDORID, PRICELISTDATE, UPCCD, VENDORPRICE, CURRENTPRICE) VALUES ('101', '2026-12-01', '11110000903', 3.29, 'Y')")
+        Dim sent As String = Nothing
+        For Each code In {"11110000903", "11110000910"}
+            Call New Translator().toXML(New WIC.FoodInstruments.UPC With {.UpcCd = "000000" & code, .StateCd = "ZZ"}, sent)
+            Assert.Equal(code = "11110000903", ServiceInstance.FoodInstrumentServices().DeleteUPC(sent).IndexOf("UPCSURVEYED") > 0)
+        Next
+        Assert.Equal("11110000903", central.ExecuteScalar("SELECT group_concat(UPCCD) FROM EbtAuthorizedUpc WHERE UPCCD IN ('11110000903', '11110000910')"))
+        Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EBTUPCAPLTYPE WHERE UPCCD = '11110000910'")))
+    End Sub
+
+    <Fact>
     Public Sub ALegalAndALocalMunicipalityAreSaved()
         ' U3 Counties: a legal municipality at an altitude the window lists, and a local municipality in it.
         Dim legal As New WIC.Utilities.LegalMunicipality With {.LegalMunicipalityId = "0007", .CountyCode = "001", .Name = "LAKESIDE", .MunicipalityFipscode = "00700",

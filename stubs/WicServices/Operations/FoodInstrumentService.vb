@@ -20,7 +20,7 @@
 ' methods and each EBT category and subcategory's most common one (040 frmMARCalculationMethod, 066 frmUPC) and their save
 ' by 050's EBTMARCalculationMethod; the national UPC file of the authorized UPCs (066 frmUPCs' exports), the previous
 ' version the import keeps (050 NationalUPCFile's backup) and its restore; the category/subcategory and approved product
-' list files sent to the EBT processor (066 frmUPCs), as 041's SendEbtBatchFiles sends them.
+' list files sent to the EBT processor (066 frmUPCs), as 041's SendEbtBatchFiles sends them; a UPC's delete (066 frmUPCs).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -227,6 +227,17 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function GetEBTReconciliationData(ByVal StartDate As Date, ByVal EndDate As Date) As DataSet
             Return New WIC.FoodInstruments.EBTReconciliation(StartDate, EndDate, True).ReconciliationDataset
+        End Function
+
+        ''' <summary>066 frmUPCs' Delete, by 050's DeleteUPC: nothing once deleted; a UPC it refuses as a vendor's price names it
+        ''' answers its error (UPCSURVEYED) as the Translator's XML, whose text the window reads.</summary>
+        Public Function DeleteUPC(ByVal UpcXml As WIC.FoodInstruments.UPC) As String
+            Try
+                Call New WIC.FoodInstruments.FoodInstrumentsManager().DeleteUPC(UpcXml)
+                Return String.Empty
+            Catch ex As Exception When ex.Message = "UPCSURVEYED"
+                Return Answers.TranslatorXml(ex)
+            End Try
         End Function
 
     End Class
