@@ -76,7 +76,7 @@ INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (2, 1);
 INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (3, 1);
 
 -- The user, with the role at the clinic and at the state office.
-INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('clinic1', 'NIWKYCedHPpj4WC8fRE+UA==', 'Clara', 'Clinic', 'C', '2099-12-31', 'Y', '2', '2024-01-01', 'N', 'N', 'N', 'N');
+INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('clinic1', 'NIWKYCedHPpj4WC8fRE+UA==', 'Clara', 'Clinic', 'C', NULL, 'Y', '2', '2024-01-01', 'N', 'N', 'N', 'N');
 
 -- The account the session manager calls the web services with before a user has logged in (031 Startup: the
 -- security settings and the profile of the user who logs in), password "<BATCH_USER_PASSWORD>" as 031 sends it.
@@ -444,7 +444,7 @@ INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) SELECT PERMISSIONID, 1 FROM PE
 INSERT INTO Role (RoleID, RoleName, DESCRIPTION) VALUES (2, 'Clinic Aide', 'Runs the clinic application without its functions');
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Role', 2);
 INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (1, 2);
-INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('aide01', 'NIWKYCedHPpj4WC8fRE+UA==', 'Ada', 'Aide', 'C', '2099-12-31', 'Y', '1', '2024-01-01', 'N', 'N', 'N', 'N');
+INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('aide01', 'NIWKYCedHPpj4WC8fRE+UA==', 'Ada', 'Aide', 'C', NULL, 'Y', '1', '2024-01-01', 'N', 'N', 'N', 'N');
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 2, 'aide01');
 
 -- Password, lockout and session rules.

@@ -31,6 +31,15 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(1L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EVENT WHERE VENDORID = '321' AND TYPE = 51")))
     End Sub
 
+    ''' <summary>V5 a vendor folder's Notes: the Staff Member list of a note holds the active users (no inactive date).</summary>
+    <Fact>
+    Public Sub ANotesStaffMemberListHoldsTheActiveUsers()
+        Using notes As New WIC.Windows.Vendor.ctlNotes()
+            Dim staff = CType(GetType(WIC.Windows.Vendor.ctlNotes).GetMethod("LoadUserProfiles", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(notes, Nothing), WIC.Security.UserProfiles)
+            Assert.Contains("aide01", staff.Cast(Of WIC.Security.UserProfile)().Select(Function(user) user.UserId))
+        End Using
+    End Sub
+
     ''' <summary>V5: Create New Template (frmCreateNewTemplate) offers the mail-merge fields, in the table it lists them from.</summary>
     <Fact>
     Public Sub ANewTemplateOffersTheMailMergeFields()
