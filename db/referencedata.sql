@@ -1581,10 +1581,11 @@ INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ClassType', 1), ('Corp
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Feature', 892), ('Permission', 10892), ('HealthFacility', 2), ('MedicalHome', 2), ('REBATESCHEDULE', 1);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Manufacturer', 901), ('ManufacturerBrand', 901), ('ManufacturerBrandType', 902), ('Product', 902), ('Inventory', 902), ('InventoryLocation', 2);
 -- The vendors' size as their applications give it (annual food and WIC sales, checkout registers, square footage): Reassess
--- Peer Groups (059 VendorManager.ReassessPeerGroups) matches them with each peer group's assessment ranges.
-UPDATE VENDOR SET ANNUALFOODSALES = 1200000, ANNUALGROSSSALES = 1500000, ANNUALWICFOODSALES = 150000, CHECKOUTREGISTERS = 6, SQUAREFOOTAGE = 12000 WHERE VENDORID = '101';
-UPDATE VENDOR SET ANNUALFOODSALES = 250000, ANNUALGROSSSALES = 300000, ANNUALWICFOODSALES = 30000, CHECKOUTREGISTERS = 2, SQUAREFOOTAGE = 3000 WHERE VENDORID = '102';
-UPDATE VENDOR SET ANNUALFOODSALES = 300000, ANNUALGROSSSALES = 900000, ANNUALWICFOODSALES = 20000, CHECKOUTREGISTERS = 2, SQUAREFOOTAGE = 2500 WHERE VENDORID = '103';
+-- Peer Groups (059 VendorManager.ReassessPeerGroups) matches them with each peer group's assessment ranges. The folder's
+-- Page2 (064 ctlStoreInfo) takes the gross as its Total Food (WIC and other food) plus Total Non-food (other non-food).
+UPDATE VENDOR SET ANNUALFOODSALES = 1200000, ANNUALGROSSSALES = 1500000, ANNUALWICFOODSALES = 150000, ANNUALNONWICFOODSALES = 1050000, AnnualOtherNonWicSales = 300000, CHECKOUTREGISTERS = 6, SQUAREFOOTAGE = 12000 WHERE VENDORID = '101';
+UPDATE VENDOR SET ANNUALFOODSALES = 250000, ANNUALGROSSSALES = 300000, ANNUALWICFOODSALES = 30000, ANNUALNONWICFOODSALES = 220000, AnnualOtherNonWicSales = 50000, CHECKOUTREGISTERS = 2, SQUAREFOOTAGE = 3000 WHERE VENDORID = '102';
+UPDATE VENDOR SET ANNUALFOODSALES = 300000, ANNUALGROSSSALES = 900000, ANNUALWICFOODSALES = 20000, ANNUALNONWICFOODSALES = 280000, AnnualOtherNonWicSales = 600000, CHECKOUTREGISTERS = 2, SQUAREFOOTAGE = 2500 WHERE VENDORID = '103';
 -- PROCESSCONTROL: the one row of the process control dates (022 SystemManager.GetProcessControlInformation; the fund,
 -- report and month-end windows, 041 RollDates) from the database's making: the month now is the current month end, the
 -- quarters, halves and years are calendar ones and federal (and state) ones beginning in October; FMYR is that fiscal year.

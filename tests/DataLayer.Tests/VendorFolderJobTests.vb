@@ -37,6 +37,16 @@ Public Class VendorFolderJobTests
         Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VENDOR WHERE TRADENAME IS NULL")))
     End Sub
 
+    ''' <summary>VF1 Page2: the shipped vendors' annual sales total is their Total Food plus Total Non-food, which the page
+    ''' requires before it saves a change.</summary>
+    <Fact>
+    Public Sub TheShippedVendorsSalesTotalIsTheirFoodAndNonFoodSales()
+        For Each id In {"101", "102", "103"}
+            Dim vendor = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo(id), GetType(VendorInfo)), VendorInfo).Vendor
+            Assert.Equal(CDec(vendor.AnnualGrossSalesAmount), vendor.AnnualTotalFoodValue + vendor.AnnualTotalNonFoodValue)
+        Next
+    End Sub
+
     ''' <summary>VF1: the printed Vendor Profile (Demographics tab) is read for the vendor with its physical address, status and owner.</summary>
     <Fact>
     Public Sub AVendorsPrintedProfileHoldsItsAddressAndStatus()
