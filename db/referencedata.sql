@@ -76,7 +76,7 @@ INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (2, 1);
 INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (3, 1);
 
 -- The user, with the role at the clinic and at the state office.
-INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('clinic1', 'NIWKYCedHPpj4WC8fRE+UA==', 'Clara', 'Clinic', 'C', '2099-12-31', 'Y', '2', '2024-01-01', 'N', 'N', 'N', 'N');
+INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('clinic1', 'NIWKYCedHPpj4WC8fRE+UA==', 'Clara', 'Clinic', 'C', NULL, 'Y', '2', '2024-01-01', 'N', 'N', 'N', 'N');
 
 -- The account the session manager calls the web services with before a user has logged in (031 Startup: the
 -- security settings and the profile of the user who logs in), password "<BATCH_USER_PASSWORD>" as 031 sends it.
@@ -444,7 +444,7 @@ INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) SELECT PERMISSIONID, 1 FROM PE
 INSERT INTO Role (RoleID, RoleName, DESCRIPTION) VALUES (2, 'Clinic Aide', 'Runs the clinic application without its functions');
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Role', 2);
 INSERT INTO ROLEPERMISSION (PERMISSIONID, ROLEID) VALUES (1, 2);
-INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('aide01', 'NIWKYCedHPpj4WC8fRE+UA==', 'Ada', 'Aide', 'C', '2099-12-31', 'Y', '1', '2024-01-01', 'N', 'N', 'N', 'N');
+INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, INACTIVEDATE, Active, PARTLISTVIEWDEFAULT, PASSWORDSETDATE, PwdChangeNextLogin, PwdExpires, LockedOut, SetLockedOutDtTm) VALUES ('aide01', 'NIWKYCedHPpj4WC8fRE+UA==', 'Ada', 'Aide', 'C', NULL, 'Y', '1', '2024-01-01', 'N', 'N', 'N', 'N');
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 2, 'aide01');
 
 -- Password, lockout and session rules.
@@ -1587,10 +1587,11 @@ INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ClassType', 1), ('Corp
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Feature', 892), ('Permission', 10892), ('HealthFacility', 2), ('MedicalHome', 2), ('REBATESCHEDULE', 1);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Manufacturer', 901), ('ManufacturerBrand', 901), ('ManufacturerBrandType', 902), ('Product', 902), ('Inventory', 902), ('InventoryLocation', 2);
 -- The vendors' size as their applications give it (annual food and WIC sales, checkout registers, square footage): Reassess
--- Peer Groups (059 VendorManager.ReassessPeerGroups) matches them with each peer group's assessment ranges.
-UPDATE VENDOR SET ANNUALFOODSALES = 1200000, ANNUALGROSSSALES = 1500000, ANNUALWICFOODSALES = 150000, CHECKOUTREGISTERS = 6, SQUAREFOOTAGE = 12000 WHERE VENDORID = '101';
-UPDATE VENDOR SET ANNUALFOODSALES = 250000, ANNUALGROSSSALES = 300000, ANNUALWICFOODSALES = 30000, CHECKOUTREGISTERS = 2, SQUAREFOOTAGE = 3000 WHERE VENDORID = '102';
-UPDATE VENDOR SET ANNUALFOODSALES = 300000, ANNUALGROSSSALES = 900000, ANNUALWICFOODSALES = 20000, CHECKOUTREGISTERS = 2, SQUAREFOOTAGE = 2500 WHERE VENDORID = '103';
+-- Peer Groups (059 VendorManager.ReassessPeerGroups) matches them with each peer group's assessment ranges. The folder's
+-- Page2 (064 ctlStoreInfo) takes the gross as its Total Food (WIC and other food) plus Total Non-food (other non-food).
+UPDATE VENDOR SET ANNUALFOODSALES = 1200000, ANNUALGROSSSALES = 1500000, ANNUALWICFOODSALES = 150000, ANNUALNONWICFOODSALES = 1050000, AnnualOtherNonWicSales = 300000, CHECKOUTREGISTERS = 6, SQUAREFOOTAGE = 12000 WHERE VENDORID = '101';
+UPDATE VENDOR SET ANNUALFOODSALES = 250000, ANNUALGROSSSALES = 300000, ANNUALWICFOODSALES = 30000, ANNUALNONWICFOODSALES = 220000, AnnualOtherNonWicSales = 50000, CHECKOUTREGISTERS = 2, SQUAREFOOTAGE = 3000 WHERE VENDORID = '102';
+UPDATE VENDOR SET ANNUALFOODSALES = 300000, ANNUALGROSSSALES = 900000, ANNUALWICFOODSALES = 20000, ANNUALNONWICFOODSALES = 280000, AnnualOtherNonWicSales = 600000, CHECKOUTREGISTERS = 2, SQUAREFOOTAGE = 2500 WHERE VENDORID = '103';
 -- PROCESSCONTROL: the one row of the process control dates (022 SystemManager.GetProcessControlInformation; the fund,
 -- report and month-end windows, 041 RollDates) from the database's making: the month now is the current month end, the
 -- quarters, halves and years are calendar ones and federal (and state) ones beginning in October; FMYR is that fiscal year.
