@@ -110,6 +110,22 @@ Public Class ManagementConsoleJobTests
     End Sub
 
     <Fact>
+    Public Sub ARoleDeletedAfterALoginReadTheUsersRolesIsGoneFromTheRoles()
+        ' As frmMain's Delete sends it, once a login has read the user's roles at the location (ApplicationManager).
+        Dim role As New WIC.Security.Role()
+        role.Name = "Test Delete Role"
+        role.FeaturePermissionListItems.Add(New WIC.Security.FeaturePermissionListItem() With {.Feature = 149, .AccessLevel = 2})
+        Dim saved As WIC.Security.Role = Instance.SecurityServicesAgent.SaveRoleProfile(role, "clinic1")
+        Instance.SecurityServicesAgent.GetRoles("clinic1", 1)
+        Dim sent As String = Nothing
+        Call New Translator().toXML(New WIC.Security.Role() With {.RoleId = saved.RoleId, .Name = saved.Name}, sent)
+
+        ServiceInstance.SecurityServices().DeleteRole(sent)
+
+        Assert.Equal(0, CInt(mServices.NewCentralHelper().ExecuteScalar("SELECT COUNT(*) FROM Role WHERE RoleID = " & saved.RoleId)))
+    End Sub
+
+    <Fact>
     Public Sub TheClinicToDownloadTreeShowsTheOtherClinicsAndChecksTheOneTakenAlong()
         ' As frmClinicToDownload lists the downloadable clinics, shows the others under the first and checks a linked one.
         Dim form As New WicMgmtConsole.frmClinicToDownload()

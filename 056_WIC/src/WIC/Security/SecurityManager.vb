@@ -798,6 +798,9 @@ Namespace WIC.Security
                 Next
 
                 Dim rroleDelete As Role = New Role
+                ' The role is loaded and deleted with the mappings from GetNewMappings, as SaveRole
+                ' saves it: GetRoles leaves the shared mappings on the V_Roles view.
+                rroleDelete.FieldMappings = RoleMapping.GetNewMappings()
                 rroleDelete.RoleId = role.RoleId
                 DBHelper.Load(rroleDelete)
 
