@@ -2346,7 +2346,7 @@ Public Class EditableDataGridView
     ''' <summary>
     ''' Out-of-range indexes are clamped to the first or last row, and an empty grid does nothing.
     ''' The current column is kept, or else the first visible column by DisplayIndex is used.
-    ''' CurrentCell is cleared, so the row and that cell end up selected with no current cell, and
+    ''' CurrentCell is cleared, then the row and that cell are selected and the cell made current, and
     ''' SelectionChanged is raised directly.
     ''' </summary>
     Public Sub SelectRow(RowIndex As Integer)
@@ -2382,6 +2382,9 @@ Public Class EditableDataGridView
                 Me.CurrentCell = Nothing
                 Me.Rows(RowIndex).Selected = True
                 Me.Rows(RowIndex).Cells(intColumnIndex).Selected = True
+                ' The .NET Framework makes a cell selected with MultiSelect off the current cell; Mono
+                ' leaves none, so Edit and Delete (on a current cell) stayed off.
+                Me.CurrentCell = Me.Rows(RowIndex).Cells(intColumnIndex)
             End If
 
             Me.OnSelectionChanged(EventArgs.Empty)

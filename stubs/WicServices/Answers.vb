@@ -35,7 +35,8 @@ Namespace Global.WicServicesStandIn
 
         ''' <summary>The operations whose callers use the text as it is (the URL of an online page the vendor windows open, the
         ''' next number of an EBT batch file that the EBT management window shows, the next id of a nutrition-assessment
-        ''' question, answer, name or text that the interview package reads as a number, the id of a new online applicant
+        ''' question, answer, name or text that the interview package reads as a number, whether such a question is in use,
+        ''' which the agent reads as a Boolean, the id of a new online applicant
         ''' that Manage Web Access puts in its profile, the largest request the image and document windows size their files by,
         ''' the id of a logo saved that the images and logos window keeps, a compliance buy benefit's id and educational buy
         ''' flag that the returned benefit page splits at its comma, the highest priority of a WIC status that the prescreening
@@ -45,7 +46,7 @@ Namespace Global.WicServicesStandIn
         ''' writes into its SQL, the sanction-point total the monitoring warning letter reads as a number, whether a survey
         ''' question is in use, which the agent reads as a Boolean, whether the e-mail server answers, which the vendor agent
         ''' reads with CBool).</summary>
-        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo", "VendorServices.GetComplainceBuyFI", "ParticipantServices.GetMaximumPriorityCode", "ParticipantServices.GetEBTCardSignature", "ParticipantServices.CheckForDuplicateNutritionAssessmentContact", "ParticipantServices.GetNutritionAssessmentExists", "ParticipantServices.GetNutritionAssessmentHasRiskFactors", "ParticipantServices.ResolveEBTPending", "FinancialServices.GetTempTableName", "VendorServices.GetSanctionPointTotal", "ParticipantServices.SurveyItemIsInUse", "VendorServices.IsServerAvailable"}
+        Public ReadOnly PlainText As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VendorServices.GetCommRequestURL", "BatchProcessService.GetNxtSeqNum", "ParticipantServices.GetNextInterviewAgencyValue", "ParticipantServices.CheckInterviewAgencyRecordInUse", "VendorServices.GetNextPVendorID", "SystemService.GetMaxRequestLength", "VendorServices.SaveLogo", "VendorServices.GetComplainceBuyFI", "ParticipantServices.GetMaximumPriorityCode", "ParticipantServices.GetEBTCardSignature", "ParticipantServices.CheckForDuplicateNutritionAssessmentContact", "ParticipantServices.GetNutritionAssessmentExists", "ParticipantServices.GetNutritionAssessmentHasRiskFactors", "ParticipantServices.ResolveEBTPending", "FinancialServices.GetTempTableName", "VendorServices.GetSanctionPointTotal", "ParticipantServices.SurveyItemIsInUse", "VendorServices.IsServerAvailable"}
 
         ''' <summary>The operations whose callers read the DataSet's text as a DiffGram (the compliance investigation's
         ''' windows, 064 frmHiRisk_InitiateComplianceInvestigation and frmCompleteComplianceBuy).</summary>
