@@ -142,18 +142,17 @@ Public Class ctlHtWtBlood
     ''' is shown and DoneWithEditOrAdd is raised.
     ''' </summary>
     Private Sub ShowMeasurementWindow(ByVal add As Boolean)
+        ' Edit works on the entry selected; with none (an empty list) there is nothing to edit.
+        If Not add AndAlso If(SelectedTabText = BloodTabText, dgvBlood, dgvHeightWeight).SelectedRows.Count = 0 Then Return
         If SelectedTabText = BloodTabText Then
-            Using bloodworkForm As New frmAddBloodwork
+            Using bloodworkForm As frmAddBloodwork = If(add, New frmAddBloodwork, New frmEditBloodwork With {.RowIndex = mParticipant.BloodworkItems.IndexOf(dgvBlood.SelectedRows(0).Tag)})
                 bloodworkForm.Participant = mParticipant
-                If Not add AndAlso dgvBlood.SelectedRows.Count > 0 Then
-                    bloodworkForm.Bloodwork = CType(dgvBlood.SelectedRows(0).Tag, Bloodwork)
-                End If
                 bloodworkForm.IsViewOnly = IsViewOnly
                 If bloodworkForm.ShowDialog() <> DialogResult.OK Then Return
                 mParticipant = bloodworkForm.Participant
             End Using
         Else
-            Using heightWeightForm As New frmAddHeightWeight
+            Using heightWeightForm As frmAddHeightWeight = If(add, New frmAddHeightWeight, New frmEditHeightWeight With {.RowIndex = mParticipant.AnthropContacts.IndexOf(dgvHeightWeight.SelectedRows(0).Tag)})
                 heightWeightForm.FormMode = If(add, FormModeTypeEnum.fmtAdd, FormModeTypeEnum.fmtEdit)
                 heightWeightForm.Participant = mParticipant
                 heightWeightForm.IsViewOnly = IsViewOnly

@@ -84,6 +84,36 @@ Public Class InfantEditJobTests
         Assert.Equal(#12/1/2026#, seen)
     End Sub
 
+    ''' <summary>Issue 91: HT/WT/Blood's Edit on the older of two measurements (the grid's second row, newest first) opens
+    ''' the edit dialog on that measurement's own place in her list.</summary>
+    <Fact>
+    Public Sub EditOpensTheEditDialogOnTheSelectedMeasurement()
+        Dim participant = WIC.ServiceAgents.Instance.ParticipantServicesAgent().GetParticipant("00000101")
+        participant.AnthropContacts = New AnthropContacts()
+        For Each day As Date In {#12/10/2026#, #12/18/2026#}
+            participant.AnthropContacts.Add(New AnthropContact() With {.MeasurementDate = day, .LengthInches = 64, .WeightPounds = 140, .MeasurementSource = ""})
+        Next
+        Dim seen As String = Nothing
+        Using host As New Form(), page As New WIC.Windows.Participant.ctlHtWtBlood(), clock As New Timer()
+            host.Controls.Add(page)
+            host.Show()
+            page.Participant = participant
+            page.HeightWeightGrid.CurrentCell = page.HeightWeightGrid.Rows(1).Cells(0)
+            clock.Interval = 200
+            AddHandler clock.Tick, Sub()
+                                       For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                           If open Is host Then Continue For
+                                           If seen Is Nothing Then seen = open.GetType().Name & If(TypeOf open Is WIC.Windows.Participant.frmEditHeightWeight, " " & CType(open, WIC.Windows.Participant.frmEditHeightWeight).RowIndex, "")
+                                           open.Close()
+                                       Next
+                                   End Sub
+            clock.Start()
+            page.EditButton.PerformClick()
+            clock.Stop()
+        End Using
+        Assert.Equal("frmEditHeightWeight 0", seen)
+    End Sub
+
     ''' <summary>Her Health Information page, once she has a postpartum record, reads her history from her woman record.</summary>
     <Fact>
     Public Sub TheShippedWomanComesWithHerWomanRecord()
