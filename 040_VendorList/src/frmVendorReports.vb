@@ -25,6 +25,43 @@ Namespace Global.WIC.Windows.Vendor
 
         Private Const DialogTitle As String = "Vendor Reports"
 
+        ''' <summary>
+        ''' A report listed after the four: its row, whether its dialog asks for a date range (else only
+        ''' the destination), and its definition from the dates and parameters (Nothing where no rows).
+        ''' </summary>
+        Public Class ListedReport
+            Public ReadOnly Name, Description As String
+            Public ReadOnly AsksDateRange As Boolean
+            Public ReadOnly Define As Func(Of Date, Date, IReportParameter(), IReportDefinition)
+
+            Public Sub New(ByVal name As String, ByVal description As String, ByVal asksDateRange As Boolean, ByVal define As Func(Of Date, Date, IReportParameter(), IReportDefinition))
+                Me.Name = name
+                Me.Description = description
+                Me.AsksDateRange = asksDateRange
+                Me.Define = define
+            End Sub
+        End Class
+
+        Private Shared ReadOnly Property Service() As WIC.ServiceAgents.VendorServices.VendorServices
+            Get
+                Return WIC.ServiceAgents.ServiceInstance.VendorServices
+            End Get
+        End Property
+
+        ''' <summary>The first commit's other vendor reports, each through the data call its list item and mapping name.</summary>
+        Public Shared ReadOnly ListedReports() As ListedReport = {
+            New ListedReport("Authorized Vendors", "Lists the authorized vendors.", False, Function(f, t, p) Define(Of AuthorizedVendorListItems)(Service.GetAuthorizedVendors(), Function(i) New AuthorizedVendorsReportDefinition(i, p))),
+            New ListedReport("Action Date Due", "Lists the events and follow-up activities with their action dates.", False, Function(f, t, p) Define(Of FAEventActionDateListItems)(Service.GetFAEventActionDates(), Function(i) New EventFALogReportDefinition(i, p))),
+            New ListedReport("Default Food Package", "Lists the default food packages.", False, Function(f, t, p) DefineData(ReadData(New dsDefaultFoodPackageReportData, Service.GetDefaultFoodPackageReportData()), Function(d) New DefaultFoodPackageReportDefinition(DirectCast(d, dsDefaultFoodPackageReportData), p))),
+            New ListedReport("Average Actual Price Comparison", "Compares the vendors' average actual prices by peer group and food instrument type.", False, Function(f, t, p) DefineData(Service.GetAveActualPriceComparisonListItems(), Function(d) New AveActualPriceComparisonReportDefinition(d, p))),
+            New ListedReport("Vendor Listing - Numeric by Vendor ID", "Lists the vendors by vendor ID.", False, Function(f, t, p) Define(Of VendorListings)(CStr(Service.GetVendorListings(True)), Function(i) New VendorListingReportDefinition(i, p, True))),
+            New ListedReport("Vendor Listing - Alphabetic by Vendor Name", "Lists the vendors by name.", False, Function(f, t, p) Define(Of VendorListings)(CStr(Service.GetVendorListings(False)), Function(i) New VendorListingReportDefinition(i, p, False))),
+            New ListedReport("Vendor Training History", "Lists the trainings vendors attended in a date range.", True, Function(f, t, p) Define(Of TrainingHistoryReportListItems)(Service.GetTrainingHistory(New String() {String.Empty}, f, t), Function(i) New TrainingHistoryReportDefinition(i, p))),
+            New ListedReport("Vendor Participant Ratio Details", "Lists the participants redeeming at each vendor in a date range.", True, Function(f, t, p) Define(Of VendorParticipantRatios)(Service.GetVendorParticipantRatios("0", f, t, False), Function(i) New VendorParticipantRatioReportDefinition(i, p, True))),
+            New ListedReport("Vendor Participant Ratio Summary", "Summarizes the participants redeeming at each vendor in a date range.", True, Function(f, t, p) Define(Of VendorParticipantRatios)(Service.GetVendorParticipantRatios("0", f, t, True), Function(i) New VendorParticipantRatioReportDefinition(i, p, False))),
+            New ListedReport("Vendors With No Redemptions In Last 90 Days", "Lists the vendors with no redemptions in a date range.", True, Function(f, t, p) Define(Of VendorNoRedemptionListItems)(Service.GetVendorsWithNoRedemptionsInLast90Days(f, t), Function(i) New VendorsWithNoRedemptionsInLast90DaysReportDefinition(i, p))),
+            New ListedReport("Vendors with Pending Price Lists", "Lists the vendors whose price lists are pending in a date range.", True, Function(f, t, p) Define(Of VendorPendingPriceListItems)(Service.GetVendorPendingPriceList(f, t), Function(i) New VendorswithPendingPriceListsReportDefinition(i, p)))}
+
         Public Sub New(ByVal formIcon As Icon)
             MyBase.New()
 
@@ -46,6 +83,9 @@ Namespace Global.WIC.Windows.Vendor
                 AddItemToList(VendorReportEnum.VendorComplaints, "Vendor Complaints", "Lists the complaints against vendors received in a date range.")
                 AddItemToList(VendorReportEnum.VendorMonitoring, "Vendor Monitoring", "Lists the monitoring visits of vendors in a date range.")
                 AddItemToList(VendorReportEnum.ViolationSummary, "Violation Summary", "Summarizes the vendor violations found in a date range.")
+                For Each report As ListedReport In ListedReports
+                    AddItemToList(report, report.Name, report.Description)
+                Next
             Catch ex As Exception
                 HandleException(ex, Me.Text)
             End Try
@@ -67,7 +107,7 @@ Namespace Global.WIC.Windows.Vendor
 
 #Region "Private methods"
 
-        Private Sub AddItemToList(ByVal report As VendorReportEnum, ByVal reportName As String, ByVal description As String)
+        Private Sub AddItemToList(ByVal report As Object, ByVal reportName As String, ByVal description As String)
             Dim theItem As ListViewItem = lstReportSelection.Items.Add(reportName)
             theItem.SubItems.Add(description)
             theItem.Tag = report
@@ -79,6 +119,11 @@ Namespace Global.WIC.Windows.Vendor
             Me.Cursor = Cursors.WaitCursor
             Try
                 Dim selectedItem As ListViewItem = lstReportSelection.SelectedItems.Item(0)
+
+                If TypeOf selectedItem.Tag Is ListedReport Then
+                    GenerateListedReport(DirectCast(selectedItem.Tag, ListedReport), selectedItem.Text)
+                    Exit Sub
+                End If
 
                 Select Case CType(selectedItem.Tag, VendorReportEnum)
                     Case VendorReportEnum.TerminatedVendors
@@ -161,6 +206,61 @@ Namespace Global.WIC.Windows.Vendor
                 theFrm.Dispose()
             End Try
         End Sub
+
+        ''' <summary>
+        ''' A listed report: its dialog (date range or destination), then its definition, sent as the four send theirs.
+        ''' </summary>
+        Private Sub GenerateListedReport(ByVal report As ListedReport, ByVal reportName As String)
+            Dim theFrm As frmReportDialogWithDestination
+            If report.AsksDateRange Then
+                theFrm = New frmReportDialogWithDateRange With {.ShowAvailableClinics = False}
+            Else
+                theFrm = New frmReportDialogWithDestination
+            End If
+            Try
+                theFrm.Text = "Generate " & reportName & " Report"
+                theFrm.CtlNoticeType.Visible = False
+
+                If theFrm.ShowDialog() = DialogResult.OK Then
+                    Dim definition As IReportDefinition
+                    If report.AsksDateRange Then
+                        Dim dates As frmReportDialogWithDateRange = DirectCast(theFrm, frmReportDialogWithDateRange)
+                        definition = report.Define(dates.StartDate, dates.EndDate, ReportParameters(reportName))
+                    Else
+                        definition = report.Define(Date.MinValue, Date.MinValue, ReportParameters(reportName))
+                    End If
+
+                    If definition Is Nothing Then
+                        ShowNoData()
+                    Else
+                        ReportManager.SendReport(definition, theFrm.ReportDestination, WIC.Shared.Settings.PrinterType.Report, If(report.AsksDateRange, PaperOrientation.Landscape, PaperOrientation.Portrait))
+                    End If
+                End If
+            Finally
+                theFrm.Dispose()
+            End Try
+        End Sub
+
+        ''' <summary>The definition of the list items the service answered, Nothing where it answered none.</summary>
+        Private Shared Function Define(Of T As {DRALENIA.BPDS.BusinessObjectCollection, New})(ByVal xml As String, ByVal make As Func(Of T, IReportDefinition)) As IReportDefinition
+            Dim items As DRALENIA.BPDS.BusinessObjectCollection = New T
+            Dim translator As New Translator
+            translator.fromXML(xml, items)
+            Return If(items.Count > 0, make(DirectCast(items, T)), Nothing)
+        End Function
+
+        ''' <summary>The definition of the data set the service answered, Nothing where none of its tables has a row.</summary>
+        Private Shared Function DefineData(ByVal data As DataSet, ByVal make As Func(Of DataSet, IReportDefinition)) As IReportDefinition
+            For Each table As DataTable In data.Tables
+                If table.Rows.Count > 0 Then Return make(data)
+            Next
+            Return Nothing
+        End Function
+
+        Private Shared Function ReadData(ByVal data As DataSet, ByVal xml As String) As DataSet
+            data.ReadXml(New IO.StringReader(xml))
+            Return data
+        End Function
 
         Private Sub ShowNoData()
             ' "No records were found that match the search criteria."

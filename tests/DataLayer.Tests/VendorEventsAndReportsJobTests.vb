@@ -155,6 +155,21 @@ Public Class VendorEventsAndReportsJobTests
         End Using
     End Sub
 
+    ''' <summary>VendorList > File > Reports (040 frmVendorReports): the first commit's other vendor reports are listed after
+    ''' the four; one over a date range reads its rows through its data call into its definition.</summary>
+    <Fact>
+    Public Sub TheVendorReportsListOffersTheOtherVendorReports()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO V_VENDOR_NO_REDEMPTIONS (VENDORID, TRADENAME, PHYSICALCITY, CONTRACTSTARTDATE, CURRENTSTATUS) VALUES ('551', 'Birch Market', 'Springfield', '2026-01-01', '3')")
+        Using form As New WIC.Windows.Vendor.frmVendorReports(Nothing)
+            form.Show()
+            Dim rows = CType(form.Controls.Find("lstReportSelection", True).Single(), System.Windows.Forms.ListView).Items.Cast(Of System.Windows.Forms.ListViewItem)()
+            Dim report = CType(rows.Single(Function(row) row.Text = "Vendors With No Redemptions In Last 90 Days").Tag, WIC.Windows.Vendor.frmVendorReports.ListedReport)
+
+            Dim definition = Assert.IsType(Of WIC.Windows.Vendor.VendorsWithNoRedemptionsInLast90DaysReportDefinition)(report.Define(#9/1/2026#, #11/30/2026#, {}))
+            Assert.Contains(CType(definition.Data, VendorNoRedemptionListItems).Cast(Of VendorNoRedemptionListItem)(), Function(item) item.VendorId = "551")
+        End Using
+    End Sub
+
     ''' <summary>VF2 Event Log > Add Event > Not Approved Checks (036 frmChecksNotApproved): Reason Denied takes no more than
     ''' the 3 characters its column (REASONDENIED) holds.</summary>
     <Fact>

@@ -33,9 +33,7 @@ Public Class VendorNoRedemptionListItemMapping
             .Add(New FieldMapping("PhysicalCity", "PHYSICALCITY", False, "String", DataType.String, 30))
             .Add(New FieldMapping("PhysicalState", "PHYSICALSTATECD", False, "String", DataType.String, 2))
             .Add(New FieldMapping("PhysicalZip", "PHYSICALZIPCODE", False, "String", DataType.String, 9))
-            .Add(New FieldMapping("ContractStartDate", "CONTRACTSTARTDATE", False, "Date", DataType.Date, 0))
             .Add(New FieldMapping("PaidDate", "PAIDDATE", False, "Date", DataType.Date, 0))
-            ' ContractDate maps the same CONTRACTSTARTDATE column as ContractStartDate.
             .Add(New FieldMapping("ContractDate", "CONTRACTSTARTDATE", False, "Date", DataType.Date, 0))
             .Add(New FieldMapping("CurrentStatus", "CURRENTSTATUS", False, "String", DataType.String, 1))
 
