@@ -33,12 +33,22 @@ Namespace Global.WIC.Windows.Vendor
             Public ReadOnly Name, Description As String
             Public ReadOnly AsksDateRange As Boolean
             Public ReadOnly Define As Func(Of Date, Date, IReportParameter(), IReportDefinition)
+            Public ReadOnly Dialog As Func(Of Form)
 
             Public Sub New(ByVal name As String, ByVal description As String, ByVal asksDateRange As Boolean, ByVal define As Func(Of Date, Date, IReportParameter(), IReportDefinition))
                 Me.Name = name
                 Me.Description = description
                 Me.AsksDateRange = asksDateRange
                 Me.Define = define
+            End Sub
+
+            ''' <summary>
+            ''' A report with the first commit's dialog made for it: one that sends the report itself (no definition), or
+            ''' one whose date range and destination (CtlDateRange, CtlReportDestination) give the definition's.
+            ''' </summary>
+            Public Sub New(ByVal name As String, ByVal description As String, ByVal dialog As Func(Of Form), Optional ByVal define As Func(Of Date, Date, IReportParameter(), IReportDefinition) = Nothing)
+                Me.New(name, description, True, define)
+                Me.Dialog = dialog
             End Sub
         End Class
 
@@ -60,7 +70,11 @@ Namespace Global.WIC.Windows.Vendor
             New ListedReport("Vendor Participant Ratio Details", "Lists the participants redeeming at each vendor in a date range.", True, Function(f, t, p) Define(Of VendorParticipantRatios)(Service.GetVendorParticipantRatios("0", f, t, False), Function(i) New VendorParticipantRatioReportDefinition(i, p, True))),
             New ListedReport("Vendor Participant Ratio Summary", "Summarizes the participants redeeming at each vendor in a date range.", True, Function(f, t, p) Define(Of VendorParticipantRatios)(Service.GetVendorParticipantRatios("0", f, t, True), Function(i) New VendorParticipantRatioReportDefinition(i, p, False))),
             New ListedReport("Vendors With No Redemptions In Last 90 Days", "Lists the vendors with no redemptions in a date range.", True, Function(f, t, p) Define(Of VendorNoRedemptionListItems)(Service.GetVendorsWithNoRedemptionsInLast90Days(f, t), Function(i) New VendorsWithNoRedemptionsInLast90DaysReportDefinition(i, p))),
-            New ListedReport("Vendors with Pending Price Lists", "Lists the vendors whose price lists are pending in a date range.", True, Function(f, t, p) Define(Of VendorPendingPriceListItems)(Service.GetVendorPendingPriceList(f, t), Function(i) New VendorswithPendingPriceListsReportDefinition(i, p)))}
+            New ListedReport("Vendors with Pending Price Lists", "Lists the vendors whose price lists are pending in a date range.", True, Function(f, t, p) Define(Of VendorPendingPriceListItems)(Service.GetVendorPendingPriceList(f, t), Function(i) New VendorswithPendingPriceListsReportDefinition(i, p))),
+            New ListedReport("Vendors without Monitoring Visits", "Lists the vendors with no monitoring visit in a date range.", Function() New frmGenerateVendorWithoutMonitoringVisit, Function(f, t, p) Define(Of VendorWithoutMonitoringReportListItems)(Service.GetVendorWithoutMonitoringVisitReportListItems(f, t), Function(i) New VendorWithoutMonitoringReportDefinition(i, p))),
+            New ListedReport("Corporate Store Listing", "Lists the stores of a corporate parent.", Function() New frmCorporateStoreListing),
+            New ListedReport("Routine Monitoring Schedule", "Chooses a percentage of the vendors for routine monitoring.", Function() New frmRoutineMonitoringSchedule),
+            New ListedReport("Integrity Profile", "Writes the vendor integrity profile file of a federal fiscal year.", Function() New frmGenerateIntegrityProfile)}
 
         Public Sub New(ByVal formIcon As Icon)
             MyBase.New()
@@ -211,6 +225,23 @@ Namespace Global.WIC.Windows.Vendor
         ''' A listed report: its dialog (date range or destination), then its definition, sent as the four send theirs.
         ''' </summary>
         Private Sub GenerateListedReport(ByVal report As ListedReport, ByVal reportName As String)
+            If report.Dialog IsNot Nothing Then
+                Dim dialog As Object = report.Dialog()
+                Try
+                    If dialog.ShowDialog() = DialogResult.OK AndAlso report.Define IsNot Nothing Then
+                        Dim definition As IReportDefinition = report.Define(dialog.CtlDateRange.StartDate, dialog.CtlDateRange.EndDate, ReportParameters(reportName))
+                        If definition Is Nothing Then
+                            ShowNoData()
+                        Else
+                            ReportManager.SendReport(definition, dialog.CtlReportDestination.OutputDestination, WIC.Shared.Settings.PrinterType.Report, PaperOrientation.Landscape)
+                        End If
+                    End If
+                Finally
+                    dialog.Dispose()
+                End Try
+                Exit Sub
+            End If
+
             Dim theFrm As frmReportDialogWithDestination
             If report.AsksDateRange Then
                 theFrm = New frmReportDialogWithDateRange With {.ShowAvailableClinics = False}

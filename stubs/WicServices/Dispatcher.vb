@@ -78,7 +78,8 @@ Namespace Global.WicServicesStandIn
             {"SystemService.SaveAddressCrossRefRecord", "SaveAddressCrossRef"},
             {"VendorServices.DeleteOwner", "DeletePartnershipOwner"},
             {"VendorServices.SubmitEmailJob", "SendEmail"},
-            {"VendorServices.SavePeerGroupFoodItem", "SavePeerGroupFoodItems"} ' no offline branch: the windows send a collection
+            {"VendorServices.SavePeerGroupFoodItem", "SavePeerGroupFoodItems"}, ' no offline branch: the windows send a collection
+            {"VendorServices.GetVendorWithoutMonitoringVisitReportListItems", "GetVendorWithoutMonitoringReportListItems"}
         }
 
         ''' <summary>The client proxies' operations by service and operation name: what the client sends and reads.</summary>

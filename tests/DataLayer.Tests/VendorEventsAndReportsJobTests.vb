@@ -170,6 +170,20 @@ Public Class VendorEventsAndReportsJobTests
         End Using
     End Sub
 
+    ''' <summary>VendorList > File > Reports > Vendors without Monitoring Visits (040 frmVendorReports): the report opens the
+    ''' first commit's dialog made for it, and its data call is served, its rows read into its definition.</summary>
+    <Fact>
+    Public Sub AReportWithItsOwnDialogOpensItAndReadsItsRows()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO V_VENDOR_WITHOUT_MONITORING_REPORTITEMS (VendorId, VendorName, StartDate) VALUES ('552', 'Cedar Foods', '2026-10-05')")
+        Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendors without Monitoring Visits")
+
+        Using dialog = report.Dialog()
+            Assert.IsType(Of WIC.Windows.Vendor.frmGenerateVendorWithoutMonitoringVisit)(dialog)
+        End Using
+        Dim definition = Assert.IsType(Of WIC.Windows.Vendor.VendorWithoutMonitoringReportDefinition)(report.Define(#10/1/2026#, #10/31/2026#, {}))
+        Assert.Equal("552", CType(definition.Data, VendorWithoutMonitoringReportListItems).Cast(Of VendorWithoutMonitoringReportListItem)().Single().VendorId)
+    End Sub
+
     ''' <summary>VF2 Event Log > Add Event > Not Approved Checks (036 frmChecksNotApproved): Reason Denied takes no more than
     ''' the 3 characters its column (REASONDENIED) holds.</summary>
     <Fact>
