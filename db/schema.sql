@@ -10637,6 +10637,20 @@ SELECT CAST(x.TableKey AS varchar(6)) AS VENDORID, IFNULL(c.FirstName, '') || ' 
 FROM ContactCrossRef x JOIN Contact c ON c.ContactID = x.ContactID
 WHERE x.TableName = 'VENDOR' AND x.ContactType = 'Owner' AND x.Active = 'Y';
 
+-- v_Vendor_Addresses (059 VendorManager GetVendorListings; VendorList > Reports > Vendor Listing): each vendor's physical
+-- address (AddressCrossRef of table VENDOR, type Phys).
+CREATE VIEW v_Vendor_Addresses AS
+SELECT CAST(x.TableKey AS varchar(6)) AS VendorID, a.Address1 AS PHYSICALADDRESS1, a.Address2 AS PHYSICALADDRESS2,
+       a.City AS PHYSICALCITY, a.StateCd AS PHYSICALSTATECD, a.ZIPCode AS PHYSICALZIPCODE, a.CountyCd AS COUNTYCD
+FROM AddressCrossRef x JOIN Address a ON a.AddressID = x.AddressID
+WHERE x.TableName = 'VENDOR' AND x.AddressType = 'Phys';
+
+-- V_VENDOR (059 VendorManager GetVendorParticipantRatios; VendorList > Reports > Vendor Participant Ratio): each vendor
+-- with its physical address and county (v_Vendor_Addresses).
+CREATE VIEW V_VENDOR AS
+SELECT v.*, ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2, ad.PHYSICALCITY, ad.PHYSICALSTATECD, ad.COUNTYCD
+FROM VENDOR v LEFT JOIN v_Vendor_Addresses ad ON ad.VendorID = v.VENDORID;
+
 -- v_Owner (059 VendorManager GetOwner, GetOwners, GetVendorOwners; 066 frmOwners): each vendor's owner (ContactCrossRef of
 -- table VENDOR, type Owner, which 064 frmOwnerInfo writes) with its contact, its physical address (AddressCrossRef of
 -- table ContactXR, type Phys) and the vendor's trade name.

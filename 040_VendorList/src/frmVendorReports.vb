@@ -71,6 +71,11 @@ Namespace Global.WIC.Windows.Vendor
             New ListedReport("Vendor Participant Ratio Summary", "Summarizes the participants redeeming at each vendor in a date range.", True, Function(f, t, p) Define(Of VendorParticipantRatios)(Service.GetVendorParticipantRatios("0", f, t, True), Function(i) New VendorParticipantRatioReportDefinition(i, p, False))),
             New ListedReport("Vendors With No Redemptions In Last 90 Days", "Lists the vendors with no redemptions in a date range.", True, Function(f, t, p) Define(Of VendorNoRedemptionListItems)(Service.GetVendorsWithNoRedemptionsInLast90Days(f, t), Function(i) New VendorsWithNoRedemptionsInLast90DaysReportDefinition(i, p))),
             New ListedReport("Vendors with Pending Price Lists", "Lists the vendors whose price lists are pending in a date range.", True, Function(f, t, p) Define(Of VendorPendingPriceListItems)(Service.GetVendorPendingPriceList(f, t), Function(i) New VendorswithPendingPriceListsReportDefinition(i, p))),
+            New ListedReport("Monthly State Registration Listing", "Lists the vendors registered with the state by the month the date range starts in.", True, Function(f, t, p) Define(Of StateRegistrationListItems)(Service.GetStateRegistrationListItems(f.Month, f.Year), Function(i) New MonthlyStateRegListingReportDefinition(i, p))),
+            New ListedReport("Monthly State Registration Summary", "Summarizes the vendors registered with the state by the month the date range starts in.", True, Function(f, t, p) Define(Of StateRegistrationListItems)(Service.GetStateRegistrationListItems(f.Month, f.Year), Function(i) New MonthlyStateRegSummaryReportDefinition(i, p))),
+            New ListedReport("Vendor By County", "Lists the vendors' redemptions by county in the fiscal year the date range ends in.", True, Function(f, t, p) Define(Of VendorByCountyListItems)(Service.GetVendorsByCountyListItems(String.Empty, String.Empty, CStr(t.Year)), Function(i) New VendorByCountyReportDefinition(i, p))),
+            New ListedReport("Vendor Ranking by Number of Checks Redeemed", "Ranks the vendors by the checks redeemed in the month the date range starts in.", True, Function(f, t, p) DefineRanking(Service.GetVendorRankingInfo(0, f.Month, f.Year), p, True)),
+            New ListedReport("Vendor Ranking by Value of Checks Redeemed", "Ranks the vendors by the value of the checks redeemed in the month the date range starts in.", True, Function(f, t, p) DefineRanking(Service.GetVendorRankingInfo(0, f.Month, f.Year), p, False)),
             New ListedReport("Vendors without Monitoring Visits", "Lists the vendors with no monitoring visit in a date range.", Function() New frmGenerateVendorWithoutMonitoringVisit, Function(f, t, p) Define(Of VendorWithoutMonitoringReportListItems)(Service.GetVendorWithoutMonitoringVisitReportListItems(f, t), Function(i) New VendorWithoutMonitoringReportDefinition(i, p))),
             New ListedReport("Corporate Store Listing", "Lists the stores of a corporate parent.", Function() New frmCorporateStoreListing),
             New ListedReport("Routine Monitoring Schedule", "Chooses a percentage of the vendors for routine monitoring.", Function() New frmRoutineMonitoringSchedule),
@@ -278,6 +283,16 @@ Namespace Global.WIC.Windows.Vendor
             Dim translator As New Translator
             translator.fromXML(xml, items)
             Return If(items.Count > 0, make(DirectCast(items, T)), Nothing)
+        End Function
+
+        ''' <summary>The definition of the vendor ranking the service answered, Nothing where it ranks none.</summary>
+        Private Shared Function DefineRanking(ByVal xml As String, ByVal parameters() As IReportParameter, ByVal isByNumber As Boolean) As IReportDefinition
+            Dim info As Object = New VendorRankingInfo
+            Dim translator As New Translator
+            translator.fromXML(xml, info)
+            Dim items As VendorRankingListItems = CType(info, VendorRankingInfo).VendorRankingListItems
+            If items Is Nothing OrElse items.Count = 0 Then Return Nothing
+            Return New VendorRankingReportDefinition(items, parameters, isByNumber)
         End Function
 
         ''' <summary>The definition of the data set the service answered, Nothing where none of its tables has a row.</summary>

@@ -170,6 +170,16 @@ Public Class VendorEventsAndReportsJobTests
         End Using
     End Sub
 
+    ''' <summary>VendorList > File > Reports > Vendor Listing - Numeric by Vendor ID (040 frmVendorReports): the shipped vendors
+    ''' are listed with their physical addresses (v_Vendor_Addresses).</summary>
+    <Fact>
+    Public Sub TheVendorListingListsTheVendorsWithTheirAddresses()
+        Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendor Listing - Numeric by Vendor ID")
+
+        Dim definition = Assert.IsType(Of WIC.Windows.Vendor.VendorListingReportDefinition)(report.Define(Date.MinValue, Date.MinValue, {}))
+        Assert.Equal("20 Main Street", CType(definition.Data, VendorListings).Cast(Of VendorListing)().Single(Function(vendor) vendor.VendorId = "101").PhysicalAddress1)
+    End Sub
+
     ''' <summary>VendorList > File > Reports > Vendors without Monitoring Visits (040 frmVendorReports): the report opens the
     ''' first commit's dialog made for it, and its data call is served, its rows read into its definition.</summary>
     <Fact>
