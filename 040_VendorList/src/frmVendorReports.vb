@@ -20,7 +20,6 @@ Namespace Global.WIC.Windows.Vendor
             TerminatedVendors = 0
             VendorComplaints
             VendorMonitoring
-            ViolationSummary
         End Enum
 
         Private Const DialogTitle As String = "Vendor Reports"
@@ -60,6 +59,7 @@ Namespace Global.WIC.Windows.Vendor
 
         ''' <summary>The first commit's other vendor reports, each through the data call its list item and mapping name.</summary>
         Public Shared ReadOnly ListedReports() As ListedReport = {
+            New ListedReport("Violation Summary", "Summarizes the vendor violations found in a date range.", Function() New frmGenerateViolationReportSummary, Function(f, t, p) Define(Of ViolationSummaryListItems)(Service.GetViolationSummaryListItems(f, t), Function(i) New ViolationSummaryReportDefinition(i, p))),
             New ListedReport("Authorized Vendors", "Lists the authorized vendors.", False, Function(f, t, p) Define(Of AuthorizedVendorListItems)(Service.GetAuthorizedVendors(), Function(i) New AuthorizedVendorsReportDefinition(i, p))),
             New ListedReport("Action Date Due", "Lists the events and follow-up activities with their action dates.", False, Function(f, t, p) Define(Of FAEventActionDateListItems)(Service.GetFAEventActionDates(), Function(i) New EventFALogReportDefinition(i, p))),
             New ListedReport("Default Food Package", "Lists the default food packages.", False, Function(f, t, p) DefineData(ReadData(New dsDefaultFoodPackageReportData, Service.GetDefaultFoodPackageReportData()), Function(d) New DefaultFoodPackageReportDefinition(DirectCast(d, dsDefaultFoodPackageReportData), p))),
@@ -101,7 +101,6 @@ Namespace Global.WIC.Windows.Vendor
                 AddItemToList(VendorReportEnum.TerminatedVendors, "Terminated Vendors", "Lists the vendors whose contracts were terminated.")
                 AddItemToList(VendorReportEnum.VendorComplaints, "Vendor Complaints", "Lists the complaints against vendors received in a date range.")
                 AddItemToList(VendorReportEnum.VendorMonitoring, "Vendor Monitoring", "Lists the monitoring visits of vendors in a date range.")
-                AddItemToList(VendorReportEnum.ViolationSummary, "Violation Summary", "Summarizes the vendor violations found in a date range.")
                 For Each report As ListedReport In ListedReports
                     AddItemToList(report, report.Name, report.Description)
                 Next
@@ -209,10 +208,6 @@ Namespace Global.WIC.Windows.Vendor
                             Dim items As New VendorMonitoringReportListItems
                             translator.fromXML(WIC.ServiceAgents.ServiceInstance.VendorServices.GetVendorMonitoringReportListItems(theFrm.StartDate, theFrm.EndDate), items)
                             If items.Count > 0 Then definition = New VendorMonitoringReportDefinition(items, ReportParameters(reportName))
-                        Case VendorReportEnum.ViolationSummary
-                            Dim items As New ViolationSummaryListItems
-                            translator.fromXML(WIC.ServiceAgents.ServiceInstance.VendorServices.GetViolationSummaryListItems(theFrm.StartDate, theFrm.EndDate), items)
-                            If items.Count > 0 Then definition = New ViolationSummaryReportDefinition(items, ReportParameters(reportName))
                     End Select
 
                     If definition Is Nothing Then
