@@ -33,6 +33,8 @@ Namespace Global.WIC.Windows.Vendor
             Public ReadOnly AsksDateRange As Boolean
             Public ReadOnly Define As Func(Of Date, Date, IReportParameter(), IReportDefinition)
             Public ReadOnly Dialog As Func(Of Form)
+            Public ReadOnly FromDialog As Func(Of Object, IReportParameter(), IReportDefinition)
+            Public ReadOnly DestinationOf As Func(Of Object, OutputDestination)
 
             Public Sub New(ByVal name As String, ByVal description As String, ByVal asksDateRange As Boolean, ByVal define As Func(Of Date, Date, IReportParameter(), IReportDefinition))
                 Me.Name = name
@@ -48,6 +50,15 @@ Namespace Global.WIC.Windows.Vendor
             Public Sub New(ByVal name As String, ByVal description As String, ByVal dialog As Func(Of Form), Optional ByVal define As Func(Of Date, Date, IReportParameter(), IReportDefinition) = Nothing)
                 Me.New(name, description, True, define)
                 Me.Dialog = dialog
+            End Sub
+
+            ''' <summary>
+            ''' A report whose first-commit dialog reads its rows itself: the definition of the rows it holds, and its destination.
+            ''' </summary>
+            Public Sub New(ByVal name As String, ByVal description As String, ByVal dialog As Func(Of Form), ByVal fromDialog As Func(Of Object, IReportParameter(), IReportDefinition), ByVal destinationOf As Func(Of Object, OutputDestination))
+                Me.New(name, description, dialog)
+                Me.FromDialog = fromDialog
+                Me.DestinationOf = destinationOf
             End Sub
         End Class
 
@@ -77,6 +88,8 @@ Namespace Global.WIC.Windows.Vendor
             New ListedReport("Vendor Ranking by Number of Checks Redeemed", "Ranks the vendors by the checks redeemed in the month the date range starts in.", True, Function(f, t, p) DefineRanking(Service.GetVendorRankingInfo(0, f.Month, f.Year), p, True)),
             New ListedReport("Vendor Ranking by Value of Checks Redeemed", "Ranks the vendors by the value of the checks redeemed in the month the date range starts in.", True, Function(f, t, p) DefineRanking(Service.GetVendorRankingInfo(0, f.Month, f.Year), p, False)),
             New ListedReport("Vendors without Monitoring Visits", "Lists the vendors with no monitoring visit in a date range.", Function() New frmGenerateVendorWithoutMonitoringVisit, Function(f, t, p) Define(Of VendorWithoutMonitoringReportListItems)(Service.GetVendorWithoutMonitoringVisitReportListItems(f, t), Function(i) New VendorWithoutMonitoringReportDefinition(i, p))),
+            New ListedReport("Civil Money Penalties", "Lists the civil money penalties assessed in a date range.", Function() New frmCivilMoneyPenalties With {.CheckFromDateGreaterThanToday = True, .CheckToDateGreaterThanToday = True}, Function(d, p) If(d.CMPListItems.Count > 0, New CivilMoneyPenaltiesReportDefinition(d.CMPListItems, p), Nothing), Function(d) d.ReportDestination),
+            New ListedReport("Vendor Violations", "Lists the vendors' violations and sanctions in a date range by vendor status and criterion.", Function() New frmViolationsAndSanctions With {.CheckFromDateGreaterThanToday = True, .CheckToDateGreaterThanToday = True}, Function(d, p) If(d.VVListItems.Count > 0, New VendorViolationsReportDefinition(d.VVListItems, p), Nothing), Function(d) d.ReportOutputDestination),
             New ListedReport("Corporate Store Listing", "Lists the stores of a corporate parent.", Function() New frmCorporateStoreListing),
             New ListedReport("Routine Monitoring Schedule", "Chooses a percentage of the vendors for routine monitoring.", Function() New frmRoutineMonitoringSchedule),
             New ListedReport("Integrity Profile", "Writes the vendor integrity profile file of a federal fiscal year.", Function() New frmGenerateIntegrityProfile)}
@@ -228,7 +241,14 @@ Namespace Global.WIC.Windows.Vendor
             If report.Dialog IsNot Nothing Then
                 Dim dialog As Object = report.Dialog()
                 Try
-                    If dialog.ShowDialog() = DialogResult.OK AndAlso report.Define IsNot Nothing Then
+                    If dialog.ShowDialog() = DialogResult.OK AndAlso report.FromDialog IsNot Nothing Then
+                        Dim definition As IReportDefinition = report.FromDialog(dialog, ReportParameters(reportName))
+                        If definition Is Nothing Then
+                            ShowNoData()
+                        Else
+                            ReportManager.SendReport(definition, report.DestinationOf(dialog), WIC.Shared.Settings.PrinterType.Report, PaperOrientation.Landscape)
+                        End If
+                    ElseIf dialog.DialogResult = DialogResult.OK AndAlso report.Define IsNot Nothing Then
                         Dim definition As IReportDefinition = report.Define(dialog.CtlDateRange.StartDate, dialog.CtlDateRange.EndDate, ReportParameters(reportName))
                         If definition Is Nothing Then
                             ShowNoData()

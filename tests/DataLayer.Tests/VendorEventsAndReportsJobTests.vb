@@ -170,6 +170,22 @@ Public Class VendorEventsAndReportsJobTests
         End Using
     End Sub
 
+    ''' <summary>VendorList > File > Reports > Civil Money Penalties (040 frmVendorReports): the report opens the first commit's
+    ''' dialog made for it (frmCivilMoneyPenalties), which reads the penalties of its dates; the report is their definition.</summary>
+    <Fact>
+    Public Sub AReportWhoseDialogReadsItsRowsSendsThem()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (VENDORID, TRADENAME, PENALTYDATE, PENALTYASSESSED) VALUES ('553', 'Dogwood Deli', '2026-11-02', 300)")
+        Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Civil Money Penalties")
+
+        Using dialog = CType(report.Dialog(), WIC.Windows.Vendor.frmCivilMoneyPenalties)
+            dialog.CMPListItems = New CivilMoneyPenaltyListItems
+            Call New Translator().fromXML(ServiceInstance.VendorServices().GetCMPsReportData(#11/1/2026#, #11/30/2026#), CType(dialog.CMPListItems, DRALENIA.BPDS.BusinessObjectCollection))
+
+            Dim definition = Assert.IsType(Of WIC.Windows.Vendor.CivilMoneyPenaltiesReportDefinition)(report.FromDialog(dialog, {}))
+            Assert.Contains(CType(definition.Data, CivilMoneyPenaltyListItems).Cast(Of CivilMoneyPenaltyListItem)(), Function(item) item.VendorID = "553")
+        End Using
+    End Sub
+
     ''' <summary>VendorList > File > Reports > Vendor Listing - Numeric by Vendor ID (040 frmVendorReports): the shipped vendors
     ''' are listed with their physical addresses (v_Vendor_Addresses).</summary>
     <Fact>
