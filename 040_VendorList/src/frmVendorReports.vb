@@ -20,10 +20,79 @@ Namespace Global.WIC.Windows.Vendor
             TerminatedVendors = 0
             VendorComplaints
             VendorMonitoring
-            ViolationSummary
         End Enum
 
         Private Const DialogTitle As String = "Vendor Reports"
+
+        ''' <summary>
+        ''' A report listed after the four: its row, whether its dialog asks for a date range (else only
+        ''' the destination), and its definition from the dates and parameters (Nothing where no rows).
+        ''' </summary>
+        Public Class ListedReport
+            Public ReadOnly Name, Description As String
+            Public ReadOnly AsksDateRange As Boolean
+            Public ReadOnly Define As Func(Of Date, Date, IReportParameter(), IReportDefinition)
+            Public ReadOnly Dialog As Func(Of Form)
+            Public ReadOnly FromDialog As Func(Of Object, IReportParameter(), IReportDefinition)
+            Public ReadOnly DestinationOf As Func(Of Object, OutputDestination)
+
+            Public Sub New(ByVal name As String, ByVal description As String, ByVal asksDateRange As Boolean, ByVal define As Func(Of Date, Date, IReportParameter(), IReportDefinition))
+                Me.Name = name
+                Me.Description = description
+                Me.AsksDateRange = asksDateRange
+                Me.Define = define
+            End Sub
+
+            ''' <summary>
+            ''' A report with the first commit's dialog made for it: one that sends the report itself (no definition), or
+            ''' one whose date range and destination (CtlDateRange, CtlReportDestination) give the definition's.
+            ''' </summary>
+            Public Sub New(ByVal name As String, ByVal description As String, ByVal dialog As Func(Of Form), Optional ByVal define As Func(Of Date, Date, IReportParameter(), IReportDefinition) = Nothing)
+                Me.New(name, description, True, define)
+                Me.Dialog = dialog
+            End Sub
+
+            ''' <summary>
+            ''' A report whose first-commit dialog reads its rows itself: the definition of the rows it holds, and its destination.
+            ''' </summary>
+            Public Sub New(ByVal name As String, ByVal description As String, ByVal dialog As Func(Of Form), ByVal fromDialog As Func(Of Object, IReportParameter(), IReportDefinition), ByVal destinationOf As Func(Of Object, OutputDestination))
+                Me.New(name, description, dialog)
+                Me.FromDialog = fromDialog
+                Me.DestinationOf = destinationOf
+            End Sub
+        End Class
+
+        Private Shared ReadOnly Property Service() As WIC.ServiceAgents.VendorServices.VendorServices
+            Get
+                Return WIC.ServiceAgents.ServiceInstance.VendorServices
+            End Get
+        End Property
+
+        ''' <summary>The first commit's other vendor reports, each through the data call its list item and mapping name.</summary>
+        Public Shared ReadOnly ListedReports() As ListedReport = {
+            New ListedReport("Violation Summary", "Summarizes the vendor violations found in a date range.", Function() New frmGenerateViolationReportSummary, Function(f, t, p) Define(Of ViolationSummaryListItems)(Service.GetViolationSummaryListItems(f, t), Function(i) New ViolationSummaryReportDefinition(i, p))),
+            New ListedReport("Authorized Vendors", "Lists the authorized vendors.", False, Function(f, t, p) Define(Of AuthorizedVendorListItems)(Service.GetAuthorizedVendors(), Function(i) New AuthorizedVendorsReportDefinition(i, p))),
+            New ListedReport("Action Date Due", "Lists the events and follow-up activities with their action dates.", False, Function(f, t, p) Define(Of FAEventActionDateListItems)(Service.GetFAEventActionDates(), Function(i) New EventFALogReportDefinition(i, p))),
+            New ListedReport("Default Food Package", "Lists the default food packages.", False, Function(f, t, p) DefineData(ReadData(New dsDefaultFoodPackageReportData, Service.GetDefaultFoodPackageReportData()), Function(d) New DefaultFoodPackageReportDefinition(DirectCast(d, dsDefaultFoodPackageReportData), p))),
+            New ListedReport("Average Actual Price Comparison", "Compares the vendors' average actual prices by peer group and food instrument type.", False, Function(f, t, p) DefineData(Service.GetAveActualPriceComparisonListItems(), Function(d) New AveActualPriceComparisonReportDefinition(d, p))),
+            New ListedReport("Vendor Listing - Numeric by Vendor ID", "Lists the vendors by vendor ID.", False, Function(f, t, p) Define(Of VendorListings)(CStr(Service.GetVendorListings(True)), Function(i) New VendorListingReportDefinition(i, p, True))),
+            New ListedReport("Vendor Listing - Alphabetic by Vendor Name", "Lists the vendors by name.", False, Function(f, t, p) Define(Of VendorListings)(CStr(Service.GetVendorListings(False)), Function(i) New VendorListingReportDefinition(i, p, False))),
+            New ListedReport("Vendor Training History", "Lists the trainings vendors attended in a date range.", True, Function(f, t, p) Define(Of TrainingHistoryReportListItems)(Service.GetTrainingHistory(New String() {String.Empty}, f, t), Function(i) New TrainingHistoryReportDefinition(i, p))),
+            New ListedReport("Vendor Participant Ratio Details", "Lists the participants redeeming at each vendor in a date range.", True, Function(f, t, p) Define(Of VendorParticipantRatios)(Service.GetVendorParticipantRatios("0", f, t, False), Function(i) New VendorParticipantRatioReportDefinition(i, p, True))),
+            New ListedReport("Vendor Participant Ratio Summary", "Summarizes the participants redeeming at each vendor in a date range.", True, Function(f, t, p) Define(Of VendorParticipantRatios)(Service.GetVendorParticipantRatios("0", f, t, True), Function(i) New VendorParticipantRatioReportDefinition(i, p, False))),
+            New ListedReport("Vendors With No Redemptions In Last 90 Days", "Lists the vendors with no redemptions in a date range.", True, Function(f, t, p) Define(Of VendorNoRedemptionListItems)(Service.GetVendorsWithNoRedemptionsInLast90Days(f, t), Function(i) New VendorsWithNoRedemptionsInLast90DaysReportDefinition(i, p))),
+            New ListedReport("Vendors with Pending Price Lists", "Lists the vendors whose price lists are pending in a date range.", True, Function(f, t, p) Define(Of VendorPendingPriceListItems)(Service.GetVendorPendingPriceList(f, t), Function(i) New VendorswithPendingPriceListsReportDefinition(i, p))),
+            New ListedReport("Monthly State Registration Listing", "Lists the vendors registered with the state by the month the date range starts in.", True, Function(f, t, p) Define(Of StateRegistrationListItems)(Service.GetStateRegistrationListItems(f.Month, f.Year), Function(i) New MonthlyStateRegListingReportDefinition(i, p))),
+            New ListedReport("Monthly State Registration Summary", "Summarizes the vendors registered with the state by the month the date range starts in.", True, Function(f, t, p) Define(Of StateRegistrationListItems)(Service.GetStateRegistrationListItems(f.Month, f.Year), Function(i) New MonthlyStateRegSummaryReportDefinition(i, p))),
+            New ListedReport("Vendor By County", "Lists the vendors' redemptions by county in the fiscal year the date range ends in.", True, Function(f, t, p) Define(Of VendorByCountyListItems)(Service.GetVendorsByCountyListItems(String.Empty, String.Empty, CStr(t.Year)), Function(i) New VendorByCountyReportDefinition(i, p))),
+            New ListedReport("Vendor Ranking by Number of Checks Redeemed", "Ranks the vendors by the checks redeemed in the month the date range starts in.", True, Function(f, t, p) DefineRanking(Service.GetVendorRankingInfo(0, f.Month, f.Year), p, True)),
+            New ListedReport("Vendor Ranking by Value of Checks Redeemed", "Ranks the vendors by the value of the checks redeemed in the month the date range starts in.", True, Function(f, t, p) DefineRanking(Service.GetVendorRankingInfo(0, f.Month, f.Year), p, False)),
+            New ListedReport("Vendors without Monitoring Visits", "Lists the vendors with no monitoring visit in a date range.", Function() New frmGenerateVendorWithoutMonitoringVisit, Function(f, t, p) Define(Of VendorWithoutMonitoringReportListItems)(Service.GetVendorWithoutMonitoringVisitReportListItems(f, t), Function(i) New VendorWithoutMonitoringReportDefinition(i, p))),
+            New ListedReport("Civil Money Penalties", "Lists the civil money penalties assessed in a date range.", Function() New frmCivilMoneyPenalties With {.CheckFromDateGreaterThanToday = True, .CheckToDateGreaterThanToday = True}, Function(d, p) If(d.CMPListItems.Count > 0, New CivilMoneyPenaltiesReportDefinition(d.CMPListItems, p), Nothing), Function(d) d.ReportDestination),
+            New ListedReport("Vendor Violations", "Lists the vendors' violations and sanctions in a date range by vendor status and criterion.", Function() New frmViolationsAndSanctions With {.CheckFromDateGreaterThanToday = True, .CheckToDateGreaterThanToday = True}, Function(d, p) If(d.VVListItems.Count > 0, New VendorViolationsReportDefinition(d.VVListItems, p), Nothing), Function(d) d.ReportOutputDestination),
+            New ListedReport("Corporate Store Listing", "Lists the stores of a corporate parent.", Function() New frmCorporateStoreListing),
+            New ListedReport("Routine Monitoring Schedule", "Chooses a percentage of the vendors for routine monitoring.", Function() New frmRoutineMonitoringSchedule),
+            New ListedReport("Integrity Profile", "Writes the vendor integrity profile file of a federal fiscal year.", Function() New frmGenerateIntegrityProfile)}
 
         Public Sub New(ByVal formIcon As Icon)
             MyBase.New()
@@ -45,7 +114,9 @@ Namespace Global.WIC.Windows.Vendor
                 AddItemToList(VendorReportEnum.TerminatedVendors, "Terminated Vendors", "Lists the vendors whose contracts were terminated.")
                 AddItemToList(VendorReportEnum.VendorComplaints, "Vendor Complaints", "Lists the complaints against vendors received in a date range.")
                 AddItemToList(VendorReportEnum.VendorMonitoring, "Vendor Monitoring", "Lists the monitoring visits of vendors in a date range.")
-                AddItemToList(VendorReportEnum.ViolationSummary, "Violation Summary", "Summarizes the vendor violations found in a date range.")
+                For Each report As ListedReport In ListedReports
+                    AddItemToList(report, report.Name, report.Description)
+                Next
             Catch ex As Exception
                 HandleException(ex, Me.Text)
             End Try
@@ -67,7 +138,7 @@ Namespace Global.WIC.Windows.Vendor
 
 #Region "Private methods"
 
-        Private Sub AddItemToList(ByVal report As VendorReportEnum, ByVal reportName As String, ByVal description As String)
+        Private Sub AddItemToList(ByVal report As Object, ByVal reportName As String, ByVal description As String)
             Dim theItem As ListViewItem = lstReportSelection.Items.Add(reportName)
             theItem.SubItems.Add(description)
             theItem.Tag = report
@@ -79,6 +150,11 @@ Namespace Global.WIC.Windows.Vendor
             Me.Cursor = Cursors.WaitCursor
             Try
                 Dim selectedItem As ListViewItem = lstReportSelection.SelectedItems.Item(0)
+
+                If TypeOf selectedItem.Tag Is ListedReport Then
+                    GenerateListedReport(DirectCast(selectedItem.Tag, ListedReport), selectedItem.Text)
+                    Exit Sub
+                End If
 
                 Select Case CType(selectedItem.Tag, VendorReportEnum)
                     Case VendorReportEnum.TerminatedVendors
@@ -145,10 +221,6 @@ Namespace Global.WIC.Windows.Vendor
                             Dim items As New VendorMonitoringReportListItems
                             translator.fromXML(WIC.ServiceAgents.ServiceInstance.VendorServices.GetVendorMonitoringReportListItems(theFrm.StartDate, theFrm.EndDate), items)
                             If items.Count > 0 Then definition = New VendorMonitoringReportDefinition(items, ReportParameters(reportName))
-                        Case VendorReportEnum.ViolationSummary
-                            Dim items As New ViolationSummaryListItems
-                            translator.fromXML(WIC.ServiceAgents.ServiceInstance.VendorServices.GetViolationSummaryListItems(theFrm.StartDate, theFrm.EndDate), items)
-                            If items.Count > 0 Then definition = New ViolationSummaryReportDefinition(items, ReportParameters(reportName))
                     End Select
 
                     If definition Is Nothing Then
@@ -161,6 +233,95 @@ Namespace Global.WIC.Windows.Vendor
                 theFrm.Dispose()
             End Try
         End Sub
+
+        ''' <summary>
+        ''' A listed report: its dialog (date range or destination), then its definition, sent as the four send theirs.
+        ''' </summary>
+        Private Sub GenerateListedReport(ByVal report As ListedReport, ByVal reportName As String)
+            If report.Dialog IsNot Nothing Then
+                Dim dialog As Object = report.Dialog()
+                Try
+                    If dialog.ShowDialog() = DialogResult.OK AndAlso report.FromDialog IsNot Nothing Then
+                        Dim definition As IReportDefinition = report.FromDialog(dialog, ReportParameters(reportName))
+                        If definition Is Nothing Then
+                            ShowNoData()
+                        Else
+                            ReportManager.SendReport(definition, report.DestinationOf(dialog), WIC.Shared.Settings.PrinterType.Report, PaperOrientation.Landscape)
+                        End If
+                    ElseIf dialog.DialogResult = DialogResult.OK AndAlso report.Define IsNot Nothing Then
+                        Dim definition As IReportDefinition = report.Define(dialog.CtlDateRange.StartDate, dialog.CtlDateRange.EndDate, ReportParameters(reportName))
+                        If definition Is Nothing Then
+                            ShowNoData()
+                        Else
+                            ReportManager.SendReport(definition, dialog.CtlReportDestination.OutputDestination, WIC.Shared.Settings.PrinterType.Report, PaperOrientation.Landscape)
+                        End If
+                    End If
+                Finally
+                    dialog.Dispose()
+                End Try
+                Exit Sub
+            End If
+
+            Dim theFrm As frmReportDialogWithDestination
+            If report.AsksDateRange Then
+                theFrm = New frmReportDialogWithDateRange With {.ShowAvailableClinics = False}
+            Else
+                theFrm = New frmReportDialogWithDestination
+            End If
+            Try
+                theFrm.Text = "Generate " & reportName & " Report"
+                theFrm.CtlNoticeType.Visible = False
+
+                If theFrm.ShowDialog() = DialogResult.OK Then
+                    Dim definition As IReportDefinition
+                    If report.AsksDateRange Then
+                        Dim dates As frmReportDialogWithDateRange = DirectCast(theFrm, frmReportDialogWithDateRange)
+                        definition = report.Define(dates.StartDate, dates.EndDate, ReportParameters(reportName))
+                    Else
+                        definition = report.Define(Date.MinValue, Date.MinValue, ReportParameters(reportName))
+                    End If
+
+                    If definition Is Nothing Then
+                        ShowNoData()
+                    Else
+                        ReportManager.SendReport(definition, theFrm.ReportDestination, WIC.Shared.Settings.PrinterType.Report, If(report.AsksDateRange, PaperOrientation.Landscape, PaperOrientation.Portrait))
+                    End If
+                End If
+            Finally
+                theFrm.Dispose()
+            End Try
+        End Sub
+
+        ''' <summary>The definition of the list items the service answered, Nothing where it answered none.</summary>
+        Private Shared Function Define(Of T As {DRALENIA.BPDS.BusinessObjectCollection, New})(ByVal xml As String, ByVal make As Func(Of T, IReportDefinition)) As IReportDefinition
+            Dim items As DRALENIA.BPDS.BusinessObjectCollection = New T
+            Dim translator As New Translator
+            translator.fromXML(xml, items)
+            Return If(items.Count > 0, make(DirectCast(items, T)), Nothing)
+        End Function
+
+        ''' <summary>The definition of the vendor ranking the service answered, Nothing where it ranks none.</summary>
+        Private Shared Function DefineRanking(ByVal xml As String, ByVal parameters() As IReportParameter, ByVal isByNumber As Boolean) As IReportDefinition
+            Dim info As Object = New VendorRankingInfo
+            Dim translator As New Translator
+            translator.fromXML(xml, info)
+            Dim items As VendorRankingListItems = CType(info, VendorRankingInfo).VendorRankingListItems
+            If items Is Nothing OrElse items.Count = 0 Then Return Nothing
+            Return New VendorRankingReportDefinition(items, parameters, isByNumber)
+        End Function
+
+        ''' <summary>The definition of the data set the service answered, Nothing where none of its tables has a row.</summary>
+        Private Shared Function DefineData(ByVal data As DataSet, ByVal make As Func(Of DataSet, IReportDefinition)) As IReportDefinition
+            For Each table As DataTable In data.Tables
+                If table.Rows.Count > 0 Then Return make(data)
+            Next
+            Return Nothing
+        End Function
+
+        Private Shared Function ReadData(ByVal data As DataSet, ByVal xml As String) As DataSet
+            data.ReadXml(New IO.StringReader(xml))
+            Return data
+        End Function
 
         Private Sub ShowNoData()
             ' "No records were found that match the search criteria."

@@ -155,6 +155,61 @@ Public Class VendorEventsAndReportsJobTests
         End Using
     End Sub
 
+    ''' <summary>VendorList > File > Reports (040 frmVendorReports): the first commit's other vendor reports are listed after
+    ''' the four; one over a date range reads its rows through its data call into its definition.</summary>
+    <Fact>
+    Public Sub TheVendorReportsListOffersTheOtherVendorReports()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO V_VENDOR_NO_REDEMPTIONS (VENDORID, TRADENAME, PHYSICALCITY, CONTRACTSTARTDATE, CURRENTSTATUS) VALUES ('551', 'Birch Market', 'Springfield', '2026-01-01', '3')")
+        Using form As New WIC.Windows.Vendor.frmVendorReports(Nothing)
+            form.Show()
+            Dim rows = CType(form.Controls.Find("lstReportSelection", True).Single(), System.Windows.Forms.ListView).Items.Cast(Of System.Windows.Forms.ListViewItem)()
+            Dim report = CType(rows.Single(Function(row) row.Text = "Vendors With No Redemptions In Last 90 Days").Tag, WIC.Windows.Vendor.frmVendorReports.ListedReport)
+
+            Dim definition = Assert.IsType(Of WIC.Windows.Vendor.VendorsWithNoRedemptionsInLast90DaysReportDefinition)(report.Define(#9/1/2026#, #11/30/2026#, {}))
+            Assert.Contains(CType(definition.Data, VendorNoRedemptionListItems).Cast(Of VendorNoRedemptionListItem)(), Function(item) item.VendorId = "551")
+        End Using
+    End Sub
+
+    ''' <summary>VendorList > File > Reports > Civil Money Penalties (040 frmVendorReports): the report opens the first commit's
+    ''' dialog made for it (frmCivilMoneyPenalties), which reads the penalties of its dates; the report is their definition.</summary>
+    <Fact>
+    Public Sub AReportWhoseDialogReadsItsRowsSendsThem()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (VENDORID, TRADENAME, PENALTYDATE, PENALTYASSESSED) VALUES ('553', 'Dogwood Deli', '2026-11-02', 300)")
+        Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Civil Money Penalties")
+
+        Using dialog = CType(report.Dialog(), WIC.Windows.Vendor.frmCivilMoneyPenalties)
+            dialog.CMPListItems = New CivilMoneyPenaltyListItems
+            Call New Translator().fromXML(ServiceInstance.VendorServices().GetCMPsReportData(#11/1/2026#, #11/30/2026#), CType(dialog.CMPListItems, DRALENIA.BPDS.BusinessObjectCollection))
+
+            Dim definition = Assert.IsType(Of WIC.Windows.Vendor.CivilMoneyPenaltiesReportDefinition)(report.FromDialog(dialog, {}))
+            Assert.Contains(CType(definition.Data, CivilMoneyPenaltyListItems).Cast(Of CivilMoneyPenaltyListItem)(), Function(item) item.VendorID = "553")
+        End Using
+    End Sub
+
+    ''' <summary>VendorList > File > Reports > Vendor Listing - Numeric by Vendor ID (040 frmVendorReports): the shipped vendors
+    ''' are listed with their physical addresses (v_Vendor_Addresses).</summary>
+    <Fact>
+    Public Sub TheVendorListingListsTheVendorsWithTheirAddresses()
+        Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendor Listing - Numeric by Vendor ID")
+
+        Dim definition = Assert.IsType(Of WIC.Windows.Vendor.VendorListingReportDefinition)(report.Define(Date.MinValue, Date.MinValue, {}))
+        Assert.Equal("20 Main Street", CType(definition.Data, VendorListings).Cast(Of VendorListing)().Single(Function(vendor) vendor.VendorId = "101").PhysicalAddress1)
+    End Sub
+
+    ''' <summary>VendorList > File > Reports > Vendors without Monitoring Visits (040 frmVendorReports): the report opens the
+    ''' first commit's dialog made for it, and its data call is served, its rows read into its definition.</summary>
+    <Fact>
+    Public Sub AReportWithItsOwnDialogOpensItAndReadsItsRows()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO V_VENDOR_WITHOUT_MONITORING_REPORTITEMS (VendorId, VendorName, StartDate) VALUES ('552', 'Cedar Foods', '2026-10-05')")
+        Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendors without Monitoring Visits")
+
+        Using dialog = report.Dialog()
+            Assert.IsType(Of WIC.Windows.Vendor.frmGenerateVendorWithoutMonitoringVisit)(dialog)
+        End Using
+        Dim definition = Assert.IsType(Of WIC.Windows.Vendor.VendorWithoutMonitoringReportDefinition)(report.Define(#10/1/2026#, #10/31/2026#, {}))
+        Assert.Equal("552", CType(definition.Data, VendorWithoutMonitoringReportListItems).Cast(Of VendorWithoutMonitoringReportListItem)().Single().VendorId)
+    End Sub
+
     ''' <summary>VF2 Event Log > Add Event > Not Approved Checks (036 frmChecksNotApproved): Reason Denied takes no more than
     ''' the 3 characters its column (REASONDENIED) holds.</summary>
     <Fact>
