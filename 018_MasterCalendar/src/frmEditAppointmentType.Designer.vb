@@ -57,7 +57,6 @@ Partial Class frmEditAppointmentType
         '
         'btnOk
         '
-        Me.btnOk.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOk.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnOk.Location = New System.Drawing.Point(300, 304)
         Me.btnOk.Name = "btnOk"

@@ -473,8 +473,8 @@ Partial Public Class frmEditAppointmentType
 
         Catch ex As Exception
 
-            ' btnOk carries DialogResult.OK, which would close the dialog; resetting it to None
-            ' keeps the dialog open so the broken rules can be corrected.
+            ' Only a saved type sets OK, which closes the dialog; btnOk has no DialogResult of its own (Mono closed the
+            ' dialog as the button set its result, before this reset), so the broken rules can be corrected.
             DialogResult = DialogResult.None
             HandleException(ex, Me.Text)
 
