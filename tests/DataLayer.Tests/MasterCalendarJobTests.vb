@@ -111,4 +111,15 @@ Public Class MasterCalendarJobTests
         Assert.Equal({"1000", "Nurse"}, {item.ClassTime, item.ResourceName})
     End Sub
 
+    <Fact>
+    Public Sub AHolidayOfAllClinicsEditedTakesTheNewDescriptionForEachClinic()
+        Dim day As Date = mMonday.AddDays(21)
+        ServiceInstance.CalendarServices.SaveHolidays("010", New Object() {"011", "012"}, day, "Founders Day")
+
+        ServiceInstance.CalendarServices.SaveHolidays("010", New Object() {"011", "012"}, day, "Founders Day Observed")
+
+        Dim saved = mServices.NewCentralHelper().ExecuteDataSet("SELECT SERVICESITEID, DESCRIPTION FROM HOLIDAY WHERE HOLIDAYDATE = '" & day.ToString("yyyy-MM-dd") & "' ORDER BY SERVICESITEID").Tables(0).Rows.Cast(Of DataRow)()
+        Assert.Equal({"011 Founders Day Observed", "012 Founders Day Observed"}, saved.Select(Function(r) r("SERVICESITEID") & " " & r("DESCRIPTION")))
+    End Sub
+
 End Class

@@ -68,14 +68,17 @@ Namespace Global.WicServicesStandIn.Operations
             Return If(CObj(New CalendarManager().GetClassEnrollments(classScheduleId)), "")
         End Function
 
-        ''' <summary>018 frmToggleDayAsHoliday, Apply to Agency: the date a holiday of each clinic given.</summary>
+        ''' <summary>018 frmToggleDayAsHoliday, Apply to Agency: the date a holiday of each clinic given; a clinic's holiday
+        ''' already on the date takes the description.</summary>
         Public Sub SaveHolidays(ByVal agencyId As String, ByVal clinics() As Object, ByVal holidayDate As Date, ByVal description As String)
             Dim manager As New CalendarManager()
             For Each clinic As Object In clinics
-                Dim holiday As New Holiday()
-                holiday.AgencyId = agencyId
                 ' A clinic id comes as the text of its element (XmlNode() when the client sent no type with it).
-                holiday.ClinicId = If(TypeOf clinic Is XmlNode(), String.Concat(CType(clinic, XmlNode()).OfType(Of XmlText)().Select(Function(n) n.Value)), CStr(clinic))
+                Dim clinicId As String = If(TypeOf clinic Is XmlNode(), String.Concat(CType(clinic, XmlNode()).OfType(Of XmlText)().Select(Function(n) n.Value)), CStr(clinic))
+                Dim saved As Holidays = manager.GetHolidays(agencyId, clinicId, holidayDate, holidayDate)
+                Dim holiday As Holiday = If(saved.Count > 0, CType(saved(0), Holiday), New Holiday())
+                holiday.AgencyId = agencyId
+                holiday.ClinicId = clinicId
                 holiday.HolidayDate = holidayDate
                 holiday.Description = description
                 manager.SaveHoliday(holiday)
