@@ -604,4 +604,40 @@ Public Class VendorListOnlineJobTests
         Assert.Equal("Fine paid", mServices.NewCentralHelper().ExecuteScalar("SELECT NOTE FROM VENDORSNAP WHERE VENDORSNAPID = " & snapEvent.EventId & " AND VENDORID = '481'"))
     End Sub
 
+    ''' <summary>Manage Authorization Steps (064 frmVendorCertificationSteps): Delete on two steps of four, each question
+    ''' answered Yes, then OK: those two leave the table, and only they.</summary>
+    <Fact>
+    Public Sub TwoAuthorizationStepsDeletedLeaveTheTableAndOnlyThey()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VendorCertificationSteps (StepID, Active, EventTypeID, IsFollowup, Priority, Description) VALUES (91, 'Y', 1, 'N', 1, 'Store visit'), (92, 'Y', 1, 'N', 2, 'Price list'), (93, 'Y', 1, 'N', 3, 'Training'), (94, 'Y', 1, 'N', 4, 'Contract signed')")
+        Dim shown As New List(Of String)
+        Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToList()
+                                        shown.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)))
+                                        box.DialogResult = System.Windows.Forms.DialogResult.Yes
+                                    Next
+                                End Sub
+        answer.Start()
+        ' A staff member allowed the list's writes and deletes, as clinic1 is at the state office.
+        Dim staff = WIC.Shared.Security.ApplicationManager.CurrentStaffMember
+        WIC.Shared.Security.ApplicationManager.CurrentStaffMember = CType(Activator.CreateInstance(GetType(InfantEditJobTests).GetNestedType("AllowedStaffMember", Reflection.BindingFlags.NonPublic), True), WIC.Security.IStaffMember)
+        Using form As New WIC.Windows.Vendor.frmVendorCertificationSteps()
+            form.Show()
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            Dim grid = CType(form.GetType().GetProperty("dgvActivities", flags).GetValue(form), System.Windows.Forms.DataGridView)
+            For Each description As String In {"Training", "Store visit"}
+                Dim row = grid.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().First(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells(2).Value) = description)
+                grid.CurrentCell = grid("colDelete", row.Index)
+                form.GetType().GetMethod("dgActivities_CellContentClick", flags).Invoke(form, New Object() {grid, New System.Windows.Forms.DataGridViewCellEventArgs(grid.Columns("colDelete").Index, row.Index)})
+            Next
+            form.GetType().GetMethod("btnOK_Click", flags).Invoke(form, New Object() {Nothing, EventArgs.Empty})
+        End Using
+        answer.Stop()
+        WIC.Shared.Security.ApplicationManager.CurrentStaffMember = staff
+
+        Assert.Equal(Enumerable.Repeat("Are you sure you want to delete the selected Authorization Step?", 2), shown)
+        Dim left = mServices.NewCentralHelper().ExecuteDataSet("SELECT StepID FROM VendorCertificationSteps ORDER BY StepID").Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0)))
+        Assert.Equal({92, 94}, left)
+    End Sub
+
 End Class

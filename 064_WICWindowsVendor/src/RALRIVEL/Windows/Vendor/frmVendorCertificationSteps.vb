@@ -189,7 +189,9 @@ Public Class frmVendorCertificationSteps
                                 End If
 
                             Next
-                            .Rows.RemoveAt(e.RowIndex)
+                            ' The step leaves its table, and so the grid (Mono's Rows.RemoveAt of a bound row took another
+                            ' row out of the grid and left the table as it was).
+                            CType(.Rows(e.RowIndex).DataBoundItem, DataRowView).Delete()
                         End With
                     End If
                 End If
