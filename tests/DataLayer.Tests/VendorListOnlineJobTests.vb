@@ -640,4 +640,25 @@ Public Class VendorListOnlineJobTests
         Assert.Equal({92, 94}, left)
     End Sub
 
+    ''' <summary>Manage Corporate Parents > owner Add (064 frmEditCorporateOwner): a nine-digit SSN typed in its masked box
+    ''' passes the check, eight digits are still refused as not valid.</summary>
+    <Fact>
+    Public Sub AnOwnersNineDigitSsnPassesItsCheckAndEightDigitsDoNot()
+        Dim refused As New List(Of Boolean)
+        For Each typed As String In {"900440044", "90044004"}
+            Using form As New WIC.Windows.Vendor.frmEditCorporateOwner()
+                Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                CType(form.GetType().GetProperty("umeSSN", flags).GetValue(form), System.Windows.Forms.Control).Text = typed
+                Try
+                    form.GetType().GetMethod("Verify", flags).Invoke(form, Nothing)
+                    refused.Add(False)
+                Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is FormVerificationException
+                    refused.Add(CType(ex.InnerException, FormVerificationException).BrokenRules.Cast(Of DRALENIA.BPDS.Rule)().Any(Function(r) r.Message.Contains("Social Security Number")))
+                End Try
+            End Using
+        Next
+
+        Assert.Equal({False, True}, refused)
+    End Sub
+
 End Class
