@@ -70,4 +70,17 @@ Public Class UnseenControlsTests
         Next
     End Sub
 
+    ''' <summary>Issue 89: a participant folder's Appointments tab (005 ctlAppointments): its five buttons each hold a line of
+    ''' their caption inside their border (Mono draws a button's caption within 4 pixels of each edge, and no line taller
+    ''' than that room: at 20 pixels high none showed).</summary>
+    <Fact>
+    Public Sub TheAppointmentsButtonsHoldALineOfTheirCaption()
+        Using appointments As New WIC.Windows.Calendar.ctlAppointments()
+            For Each name In {"btnPrintSchedule", "btnApptNotice", "btnRescheduleAppt", "btnDeleteAppointment", "btnViewAll"}
+                Dim button = appointments.Controls.Find(name, True).Single()
+                Assert.True(button.Height - 8 > button.Font.Height, name)
+            Next
+        End Using
+    End Sub
+
 End Class

@@ -68,7 +68,7 @@ Partial Class ctlAppointments
         Me.btnViewAll.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnViewAll.Location = New System.Drawing.Point(600, 368)
         Me.btnViewAll.Name = "btnViewAll"
-        Me.btnViewAll.Size = New System.Drawing.Size(88, 20)
+        Me.btnViewAll.Size = New System.Drawing.Size(88, 23)
         Me.btnViewAll.TabIndex = 6
         Me.btnViewAll.Text = "&View All"
         '
@@ -94,7 +94,7 @@ Partial Class ctlAppointments
         Me.btnApptNotice.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnApptNotice.Location = New System.Drawing.Point(176, 368)
         Me.btnApptNotice.Name = "btnApptNotice"
-        Me.btnApptNotice.Size = New System.Drawing.Size(128, 20)
+        Me.btnApptNotice.Size = New System.Drawing.Size(128, 23)
         Me.btnApptNotice.TabIndex = 3
         Me.btnApptNotice.Text = "Print Appointment &Notice"
         '
@@ -105,7 +105,7 @@ Partial Class ctlAppointments
         Me.btnRescheduleAppt.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnRescheduleAppt.Location = New System.Drawing.Point(312, 368)
         Me.btnRescheduleAppt.Name = "btnRescheduleAppt"
-        Me.btnRescheduleAppt.Size = New System.Drawing.Size(136, 20)
+        Me.btnRescheduleAppt.Size = New System.Drawing.Size(136, 23)
         Me.btnRescheduleAppt.TabIndex = 4
         Me.btnRescheduleAppt.Tag = ""
         Me.btnRescheduleAppt.Text = "&Reschedule Appointments"
@@ -117,7 +117,7 @@ Partial Class ctlAppointments
         Me.btnDeleteAppointment.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnDeleteAppointment.Location = New System.Drawing.Point(464, 368)
         Me.btnDeleteAppointment.Name = "btnDeleteAppointment"
-        Me.btnDeleteAppointment.Size = New System.Drawing.Size(120, 20)
+        Me.btnDeleteAppointment.Size = New System.Drawing.Size(120, 23)
         Me.btnDeleteAppointment.TabIndex = 5
         Me.btnDeleteAppointment.Text = "&Delete Appointment"
         '
@@ -128,7 +128,7 @@ Partial Class ctlAppointments
         Me.btnPrintSchedule.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnPrintSchedule.Location = New System.Drawing.Point(72, 368)
         Me.btnPrintSchedule.Name = "btnPrintSchedule"
-        Me.btnPrintSchedule.Size = New System.Drawing.Size(88, 20)
+        Me.btnPrintSchedule.Size = New System.Drawing.Size(88, 23)
         Me.btnPrintSchedule.TabIndex = 2
         Me.btnPrintSchedule.Text = "Print &Schedule"
         '
