@@ -181,11 +181,12 @@ Public Class ctlGeographicAreaWizardStep1
                             Dim currentRowIndex As Integer = dgvGeographicAreas.CurrentRow.Index
                             Dim currentRow As DataGridViewRow = dgvGeographicAreas.Rows(currentRowIndex)
                             ' A row flagged "I" was added in this session, so deleting it resets
-                            ' the flag to " " and hides it instead of flagging it "D".
+                            ' the flag to " " and takes it out of its table instead of flagging it "D" (Mono refuses to
+                            ' hide the row at the currency manager's position, which a row added alone always is).
                             If dgvGeographicAreas.CurrentRow.Cells(mdsVendorGeographicalAreas.CustomAreas.FlagColumn.ColumnName).Value = "I" Then
                                 dgvGeographicAreas.CurrentRow.Cells(mdsVendorGeographicalAreas.CustomAreas.FlagColumn.ColumnName).Value = " "
                                 dgvGeographicAreas.CurrentCell = Nothing
-                                currentRow.Visible = False
+                                CType(currentRow.DataBoundItem, System.Data.DataRowView).Delete()
                             ElseIf Not currentRow.Cells(mdsVendorGeographicalAreas.CustomAreas.AREAIDColumn.ColumnName).Value Is Nothing Then
                                 dgvGeographicAreas.CurrentRow.Cells(mdsVendorGeographicalAreas.CustomAreas.FlagColumn.ColumnName).Value = "D"
                                 dgvGeographicAreas.CurrentCell = Nothing

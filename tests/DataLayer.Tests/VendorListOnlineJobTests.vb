@@ -661,4 +661,35 @@ Public Class VendorListOnlineJobTests
         Assert.Equal({False, True}, refused)
     End Sub
 
+    ''' <summary>Manage Geographic Areas > Custom Defined Areas (040 ctlGeographicAreaWizardStep1): a blank row added to the
+    ''' grid (flagged I, as Mono adds one on a click in the grid), Delete, Yes: the row leaves the areas, and the grid.</summary>
+    <Fact>
+    Public Sub ABlankAreaRowDeletedLeavesTheAreas()
+        Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToList()
+                                        box.DialogResult = System.Windows.Forms.DialogResult.Yes
+                                    Next
+                                End Sub
+        answer.Start()
+        Using wizard As New VendorList.frmGeographicAreaWizard(Nothing)
+            wizard.Show()
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            Dim stepOne = CType(wizard.GetType().GetField("mStep1Control", flags).GetValue(wizard), VendorList.ctlGeographicAreaWizardStep1)
+            CType(stepOne.Controls.Find("radCustom", True).Single(), System.Windows.Forms.RadioButton).Checked = True
+            Dim areas = stepOne.DSVendorGeographicalAreas.CustomAreas
+            Dim blank = areas.NewCustomAreasRow()
+            blank.ACTIVE = "Y" : blank.Flag = "I"
+            areas.AddCustomAreasRow(blank)
+            Dim grid = CType(stepOne.Controls.Find("dgvGeographicAreas", True).Single(), System.Windows.Forms.DataGridView)
+            grid.CurrentCell = grid("Delete", grid.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().Single(Function(r) r.DataBoundItem IsNot Nothing AndAlso CType(r.DataBoundItem, DataRowView).Row Is blank).Index)
+
+            stepOne.GetType().GetMethod("DeleteCurrentRow", flags).Invoke(stepOne, Nothing)
+
+            Assert.Equal(DataRowState.Detached, blank.RowState)
+            Assert.Equal(areas.Rows.Count, grid.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+        End Using
+        answer.Stop()
+    End Sub
+
 End Class
