@@ -190,8 +190,11 @@ Public Class frmVendorCertificationSteps
 
                             Next
                             ' The step leaves its table, and so the grid (Mono's Rows.RemoveAt of a bound row took another
-                            ' row out of the grid and left the table as it was).
+                            ' row out of the grid and left the table as it was); no cell is current meanwhile, as Mono adds
+                            ' a blank step where the current cell falls on the new row, and then the first step's is.
+                            .CurrentCell = Nothing
                             CType(.Rows(e.RowIndex).DataBoundItem, DataRowView).Delete()
+                            If .Rows.Count > 1 Then .CurrentCell = .Rows(0).Cells(e.ColumnIndex)
                         End With
                     End If
                 End If
