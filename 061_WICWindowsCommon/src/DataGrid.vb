@@ -68,6 +68,15 @@ Public Shadows Property DataSource() As Object
 End Property
 
 ''' <summary>
+''' A new binding context makes the grid's rows anew, so no row stays marked, as with a new list: Mono's keeps the marks,
+''' past the end of a list that shrank, where the next new list's unmarking failed ('Index was outside the bounds').
+''' </summary>
+Protected Overrides Sub OnBindingContextChanged(ByVal e As System.EventArgs)
+    ResetSelection()
+    MyBase.OnBindingContextChanged(e)
+End Sub
+
+''' <summary>
 ''' Gets or Sets the selection mode of the datagrid.
 ''' </summary>
 ''' <remarks>You can sets the selection mode depend if multiple or single rows are
