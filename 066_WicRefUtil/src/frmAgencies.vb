@@ -204,6 +204,9 @@ Public Class frmAgencies
             mAgencies.Sort("AgencyId", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
         End If
         dgAgencies.DataSource = Nothing
+        ' A fresh binding context drops the list's currency manager, which Mono leaves at its position past the end of
+        ' the list after a delete ('list position' on the next position set).
+        dgAgencies.BindingContext = New BindingContext()
         dgAgencies.DataSource = mAgencies
         dgAgencies.Refresh()
 
