@@ -377,14 +377,12 @@ Public Class frmNotification
                 ' cell.
                 dr.Flag = "D"
                 dgvNotification.CurrentRow.Cells(COL_FLAG).Value = "D"
-                ' Mono refuses to hide the row at the currency manager's position whatever the current cell:
-                ' the position moves to the first row kept.
-                For Each kept As DataGridViewRow In dgvNotification.Rows
-                    If Not kept.IsNewRow AndAlso kept.Cells(COL_FLAG).Value.ToString <> "D" Then
-                        dgvNotification.BindingContext(dgvNotification.DataSource).Position = kept.Index
-                        Exit For
-                    End If
-                Next
+                ' Mono refuses to hide the row at the currency manager's position whatever the current cell, and the
+                ' position is always one of the list's rows (with every row marked D, one stayed): the rows marked D leave
+                ' the table's view by their IDs instead; they stay in the table, which is saved.
+                With mEBTNotification.DataSet.EBTNotification
+                    .DefaultView.RowFilter = "NotificationID NOT IN (" & String.Join(",", Array.ConvertAll(.Select("Flag = 'D'"), Function(marked) marked("NotificationID").ToString())) & ")"
+                End With
                 'hide all rows that ar marked for delete
                 For Each row As DataGridViewRow In dgvNotification.Rows
                     If Not row.Cells(COL_ID).Value Is Nothing AndAlso row.Cells(COL_FLAG).Value.ToString = "D" Then
