@@ -1163,7 +1163,12 @@ Public Class frmViolationTypes
 
             Else
 
-                Me.dgvViolationTypes.Rows.Remove(Me.dgvViolationTypes.Rows(rowToDelete))
+                ' The bound row is deleted, as the .NET Framework's Remove of a bound row does (Mono's takes the grid's row
+                ' alone and leaves the table's, so nothing was deleted), with no current cell: Mono moves a current cell
+                ' left on the last row into the new row and adds a blank row to the table (OK: 'SortValue ... is DBNull').
+                Dim deleted As DataRowView = CType(Me.dgvViolationTypes.Rows(rowToDelete).DataBoundItem, DataRowView)
+                Me.dgvViolationTypes.CurrentCell = Nothing
+                deleted.Delete()
                 Me.dgvViolationTypes.EndEdit(DataGridViewDataErrorContexts.RowDeletion)
 
             End If
