@@ -392,6 +392,14 @@ Public Class frmCatSubcatMaint
                     Me.dgvSubcategories.CurrentRow.Cells("Flag").Value = "D"
 
 
+                    ' Mono refuses to hide the row at the currency manager's position whatever the current cell: the
+                    ' position moves to the first row kept.
+                    For Each kept As DataGridViewRow In dgvSubcategories.Rows
+                        If Not kept.IsNewRow AndAlso kept.Cells("Flag").Value.ToString <> "D" Then
+                            dgvSubcategories.BindingContext(dgvSubcategories.DataSource).Position = kept.Index
+                            Exit For
+                        End If
+                    Next
                     'hide deleted rows
                     For Each row As DataGridViewRow In dgvSubcategories.Rows
                         If row.Cells("Subcat").Value Is Nothing Then

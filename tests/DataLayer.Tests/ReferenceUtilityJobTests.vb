@@ -97,6 +97,33 @@ Public Class ReferenceUtilityJobTests
     End Sub
 
     <Fact>
+    Public Sub ASubcategoryAddedIsDeletedAndHiddenAtOnce()
+        ' As the category/subcategory window (U1): 002 added in the new row under 01 Milk, then its Delete answered Yes.
+        Using form As New WicRefUtil.frmCatSubcatMaint()
+            form.Show()
+            Dim grid As System.Windows.Forms.DataGridView = CType(form.GetType().GetProperty("dgvSubcategories", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), System.Windows.Forms.DataGridView)
+            grid.CurrentCell = grid("SubcatDescription", grid.NewRowIndex)
+            grid.CurrentCell.Value = "Milk, lowfat"
+            grid.CurrentCell = grid("SubcatDescription", 0)
+            grid.CurrentCell = grid("Delete", 2)
+            Dim shown As New List(Of String)
+            Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler answer.Tick, Sub()
+                                        For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToList()
+                                            shown.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)))
+                                            box.DialogResult = System.Windows.Forms.DialogResult.Yes
+                                        Next
+                                    End Sub
+            answer.Start()
+            form.GetType().GetMethod("DeleteCurrentRow", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form, Nothing)
+            answer.Stop()
+
+            Assert.Equal({"Are you sure you want to delete the selected subcategory row?"}, shown)
+            Assert.Equal({"000", "001"}, grid.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().Where(Function(row) row.Visible AndAlso Not row.IsNewRow).Select(Function(row) CStr(row.Cells("Subcat").Value)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AUPCOfTheNationalUPCFileIsAddedToTheAuthorizedUPCs()
         ' As the UPC list's Import National UPC File (U1) reads a file's record and saves it, added to the current UPCs.
         Dim path As String = IO.Path.GetTempFileName()
