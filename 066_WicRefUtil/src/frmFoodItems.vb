@@ -481,8 +481,9 @@ Public Class frmFoodItems
                     ' checked.
                     For rowCount As Integer = dgv.RowCount - 1 To 0 Step -1
                         If dgv.Rows(rowCount).Cells(dgvCols.FoodItemID).Value = FoodItemID Then
-                            dgv.Rows(rowCount).Visible = False
-                            dgv.Rows.RemoveAt(rowCount)
+                            ' The item's bound row is deleted, as the .NET Framework's RemoveAt of a bound row does: Mono's refuses
+                            ' to hide the row at the currency manager's position, and its RemoveAt leaves the table's row.
+                            CType(dgv.Rows(rowCount).DataBoundItem, DataRowView).Delete()
                         End If
                     Next
                     ' Reapplies the search text to the remaining rows.

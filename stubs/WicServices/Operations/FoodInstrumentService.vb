@@ -20,7 +20,9 @@
 ' methods and each EBT category and subcategory's most common one (040 frmMARCalculationMethod, 066 frmUPC) and their save
 ' by 050's EBTMARCalculationMethod; the national UPC file of the authorized UPCs (066 frmUPCs' exports), the previous
 ' version the import keeps (050 NationalUPCFile's backup) and its restore; the category/subcategory and approved product
-' list files sent to the EBT processor (066 frmUPCs), as 041's SendEbtBatchFiles sends them.
+' list files sent to the EBT processor (066 frmUPCs), as 041's SendEbtBatchFiles sends them; a food item deleted (066
+' frmFoodItems) by 050's DeleteFoodItem, answering nothing or the error as <ERROR Type="...">message</ERROR>, in which
+' the window finds the manager's refusal (FOODITEMINUSE, FOODITEMREFERRED).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -61,6 +63,15 @@ Namespace Global.WicServicesStandIn.Operations
             Dim categories As New WIC.FoodInstruments.EbtCategories(New WIC.FoodInstruments.dsFoodInstruments())
             categories.LoadCatSubcats(LoadOnlyUnused)
             Return categories.DataSet
+        End Function
+
+        Public Function DeletefoodItem(ByVal foodItem As WIC.FoodInstruments.FoodItem) As String
+            Try
+                Call New WIC.FoodInstruments.FoodInstrumentsManager().DeleteFoodItem(foodItem)
+                Return ""
+            Catch ex As Exception
+                Return "<ERROR Type=""" & ex.GetType().Name & """>" & System.Security.SecurityElement.Escape(ex.Message) & "</ERROR>"
+            End Try
         End Function
 
         Public Function SaveEBTCatsSubcats(ByVal dsXML As String) As DataSet
