@@ -564,9 +564,12 @@ Partial Public Class frmFoodItemBaseCatLimits
             If Not (dgv.CurrentRow Is Nothing) Then
                 mr = MsgBox(CONFIRMDELETE_MSG, MsgBoxStyle.YesNo, Me.Text)
                 If mr = MsgBoxResult.Yes Then
-                    ' Removing a bound row deletes its data row, so the deletion is sent on the
-                    ' next save.
-                    dgv.Rows.Remove(dgv.CurrentRow)
+                    ' The bound data row is deleted, as the .NET Framework's Remove of a bound row does (Mono's takes the
+                    ' grid's row alone), so the deletion is sent on the next save; its cell's edit ends first (Mono's editor
+                    ' stayed on the row that took the deleted row's place and wrote its value there).
+                    Dim deleted As DataRowView = CType(dgv.CurrentRow.DataBoundItem, DataRowView)
+                    dgv.CurrentCell = Nothing
+                    deleted.Delete()
                 End If
             End If
         Catch ex As Exception
