@@ -188,8 +188,8 @@ Public Class ManagementConsoleJobTests
     End Sub
 
     <Fact>
-    Public Sub ANotificationDeletedOfTwoIsHiddenAndSavedAway()
-        ' WicRefUtil's notification list (U6), online as the console: Delete on Bo's row, its question answered Yes; OK saves.
+    Public Sub BothNotificationsDeletedAreHiddenAndSavedAway()
+        ' WicRefUtil's notification list (U6), online as the console: Delete on Bo's row, then Ann's, each question answered Yes; OK saves.
         mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO EBTNOTIFICATION (NOTIFICATIONID, FIRSTNAME, LASTNAME, EMAIL, ProcessType) VALUES (1, 'Ann', 'Lee', 'ann@example.org', 'EBT MAR'), (2, 'Bo', 'Diaz', 'bo@example.org', 'EBT MAR')")
         Dim shown As New List(Of String)
         Dim answer As New Timer With {.Interval = 100}
@@ -205,13 +205,16 @@ Public Class ManagementConsoleJobTests
             Dim grid As DataGridView = CType(form.GetType().GetProperty("dgvNotification", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), DataGridView)
             grid.CurrentCell = grid("Delete", 1)
             form.GetType().GetMethod("DeleteCurrentRow", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)
-            Assert.Equal({True, False}, {grid.Rows(0).Visible, grid.Rows(1).Visible})
+            Assert.Equal({"Ann"}, grid.Rows.Cast(Of DataGridViewRow)().Where(Function(row) row.Visible AndAlso Not row.IsNewRow).Select(Function(row) CStr(row.Cells("FirstName").Value)))
+            ' Ann's too (issue 92): no row of the list is left.
+            grid.CurrentCell = grid("Delete", 0)
+            form.GetType().GetMethod("DeleteCurrentRow", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)
+            Assert.Empty(grid.Rows.Cast(Of DataGridViewRow)().Where(Function(row) row.Visible AndAlso Not row.IsNewRow))
             form.GetType().GetMethod("SaveChanges", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)
         End Using
         answer.Stop()
-        Assert.Equal({"Are you sure you want to delete the selected notification row?"}, shown)
-        Assert.Equal(1, CInt(mServices.NewCentralHelper().ExecuteScalar("SELECT COUNT(*) FROM EBTNOTIFICATION")))
-        Assert.Equal("Ann", mServices.NewCentralHelper().ExecuteScalar("SELECT FIRSTNAME FROM EBTNOTIFICATION"))
+        Assert.Equal({"Are you sure you want to delete the selected notification row?", "Are you sure you want to delete the selected notification row?"}, shown)
+        Assert.Equal(0, CInt(mServices.NewCentralHelper().ExecuteScalar("SELECT COUNT(*) FROM EBTNOTIFICATION")))
     End Sub
 
     <Fact>
