@@ -6,7 +6,7 @@
 ' frmComplianceBuyManagement's benefit grids list each one's DESCRIPTION by its DISTRIBUTIONITEMID), the rows 050's
 ' FoodDistributionItemMapping reads with the food item its purchase size names (FOODITEMID, which the benefit set takes); the EBT categories and subcategories (064 frmEBTRedemption, the EBT transaction
 ' history, 066 frmCatSubcatMaint), as the agent's offline branch loads them (050 EbtCategories), and their save
-' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read the saved data set back); the
+' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read back the categories and subcategories as saved, as they load them: those deleted are gone); the
 ' food price multipliers' save (040 frmMaintainFoodPriceMultipliers); the national UPC file's import (066 frmUPCImport);
 ' a benefit set's batch issue detail (062 ctlFIHistory), the empty text for a set in no batch, which the agent reads as an
 ' empty detail; an EBT issuance's number, its pending log and its cross-reference update (009 EBTIssuanceSender), by 050 EBTIssuance
@@ -79,7 +79,7 @@ Namespace Global.WicServicesStandIn.Operations
             data.ReadXml(New IO.StringReader(dsXML))
             Dim categories As New WIC.FoodInstruments.EbtCategories(data)
             categories.SaveCatSubcats()
-            Return categories.DataSet
+            Return GetEbtCatSubcats(False)
         End Function
 
         ''' <summary>The food price multipliers (040 frmMaintainFoodPriceMultipliers), by 050's SaveVendorDistPriceMultiplier,
