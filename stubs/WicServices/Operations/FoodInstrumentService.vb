@@ -6,7 +6,7 @@
 ' frmComplianceBuyManagement's benefit grids list each one's DESCRIPTION by its DISTRIBUTIONITEMID), the rows 050's
 ' FoodDistributionItemMapping reads with the food item its purchase size names (FOODITEMID, which the benefit set takes); the EBT categories and subcategories (064 frmEBTRedemption, the EBT transaction
 ' history, 066 frmCatSubcatMaint), as the agent's offline branch loads them (050 EbtCategories), and their save
-' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read the saved data set back); the
+' (frmCatSubcatMaint, frmAddCategory send the data set's XML with each row's flag and read back the categories and subcategories as saved, as they load them: those deleted are gone); the
 ' food price multipliers' save (040 frmMaintainFoodPriceMultipliers); the national UPC file's import (066 frmUPCImport);
 ' a benefit set's batch issue detail (062 ctlFIHistory), the empty text for a set in no batch, which the agent reads as an
 ' empty detail; an EBT issuance's number, its pending log and its cross-reference update (009 EBTIssuanceSender), by 050 EBTIssuance
@@ -20,7 +20,9 @@
 ' methods and each EBT category and subcategory's most common one (040 frmMARCalculationMethod, 066 frmUPC) and their save
 ' by 050's EBTMARCalculationMethod; the national UPC file of the authorized UPCs (066 frmUPCs' exports), the previous
 ' version the import keeps (050 NationalUPCFile's backup) and its restore; the category/subcategory and approved product
-' list files sent to the EBT processor (066 frmUPCs), as 041's SendEbtBatchFiles sends them; a UPC's delete (066 frmUPCs).
+' list files sent to the EBT processor (066 frmUPCs), as 041's SendEbtBatchFiles sends them; a UPC's delete (066 frmUPCs);
+' a food item deleted (066 frmFoodItems) by 050's DeleteFoodItem, answering nothing or the error as <ERROR Type="...">
+' message</ERROR>, in which the window finds the manager's refusal (FOODITEMINUSE, FOODITEMREFERRED).
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -63,12 +65,21 @@ Namespace Global.WicServicesStandIn.Operations
             Return categories.DataSet
         End Function
 
+        Public Function DeletefoodItem(ByVal foodItem As WIC.FoodInstruments.FoodItem) As String
+            Try
+                Call New WIC.FoodInstruments.FoodInstrumentsManager().DeleteFoodItem(foodItem)
+                Return ""
+            Catch ex As Exception
+                Return "<ERROR Type=""" & ex.GetType().Name & """>" & System.Security.SecurityElement.Escape(ex.Message) & "</ERROR>"
+            End Try
+        End Function
+
         Public Function SaveEBTCatsSubcats(ByVal dsXML As String) As DataSet
             Dim data As New WIC.FoodInstruments.dsFoodInstruments()
             data.ReadXml(New IO.StringReader(dsXML))
             Dim categories As New WIC.FoodInstruments.EbtCategories(data)
             categories.SaveCatSubcats()
-            Return categories.DataSet
+            Return GetEbtCatSubcats(False)
         End Function
 
         ''' <summary>The food price multipliers (040 frmMaintainFoodPriceMultipliers), by 050's SaveVendorDistPriceMultiplier,
