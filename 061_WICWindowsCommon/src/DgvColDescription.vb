@@ -284,10 +284,10 @@ Public Class DgvColDescription
 
             dgv.Columns.Add(c)
             d.mIndex = c.Index
-            ' A width of 1, which is the constructor default, means "fit to content".
-            ' GetPreferredWidth measures the cells in the grid, so this must come after
-            ' Columns.Add.
-            If (d.Width = 1 OrElse AutoSizeHdrs) Then c.Width = c.GetPreferredWidth(System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells, True)
+            ' A width of 1, which is the constructor default, means "fit to content": the grid
+            ' sizes the column to its cells and header, so this must come after Columns.Add
+            ' (Mono's GetPreferredWidth gives the minimum width, 5).
+            If (d.Width = 1 OrElse AutoSizeHdrs) Then dgv.AutoResizeColumn(c.Index, System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells)
             ' The minimum is capped at the current width. A 60-pixel column gets a minimum of 25,
             ' and a 10-pixel column keeps 10.
             If c.Visible Then c.MinimumWidth = Math.Min(25, c.Width)

@@ -1,0 +1,23 @@
+Imports System.Windows.Forms
+
+''' <summary>061's DgvColDescription.Setup over the Inventory Audit summary grid's columns (064 frmInvAud), whose counts are "fit to content" (issue 86).</summary>
+Public Class FitToContentColumnTests
+
+    <Fact>
+    Public Sub AFitToContentColumnTakesTheWidthOfItsHeading()
+        Using form As New Form(), grid As New DataGridView()
+            form.Controls.Add(grid)
+            form.Show()
+            Dim cols As Type = GetType(WIC.Windows.Vendor.frmInvAud).GetNestedType("dgvCols", Reflection.BindingFlags.NonPublic)
+
+            WIC.Windows.Common.DgvColDescription.Setup(grid, cols, True, False, True)
+
+            For Each c As DataGridViewColumn In grid.Columns
+                If Not c.Visible Then Continue For
+                Dim heading As Integer = TextRenderer.MeasureText(c.HeaderText, grid.ColumnHeadersDefaultCellStyle.Font).Width
+                Assert.True(c.Width >= heading, c.HeaderText & ": " & c.Width & " < " & heading)
+            Next
+        End Using
+    End Sub
+
+End Class
