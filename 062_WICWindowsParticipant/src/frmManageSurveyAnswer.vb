@@ -273,15 +273,16 @@ Public Class frmManageSurveyAnswer
             Me.Cursor = Cursors.WaitCursor
             Me.Verify()
             If Me.HasChanges Then
-                ' The OK button has no DialogResult of its own. The form closes only when this
-                ' value is set.
-                Me.DialogResult = DialogResult.OK
                 If Me.Answer IsNot Nothing Then
                     Me.Answer.Description = Me.AnswerDescription
                     Me.Answer.IsInUse = Me.Active
                     ' An inactive answer has no selection, so 0 is written as its sort value.
                     Me.Answer.SortValue = Me.SortValue
                 End If
+                ' The OK button has no DialogResult of its own. The form closes only when this
+                ' value is set; it is set after the answer takes its values, as under Mono setting
+                ' it raises FormClosing at once, which asked to save changes not yet taken.
+                Me.DialogResult = DialogResult.OK
             Else
                 ' Ensures the edit form gets closed even if no changes were made
                 Me.DialogResult = DialogResult.Abort

@@ -135,4 +135,30 @@ Public Class RefUtilStateJobTests
         Assert.Equal("1", CStr(mServices.NewCentralHelper().ExecuteScalar("SELECT group_concat(APLTYPE) FROM EBTUPCAPLTYPE WHERE UPCCD = '11110000201'")))
     End Sub
 
+    <Fact>
+    Public Sub AnAnswerAddedToAStateQuestionIsKeptUnderIt()
+        ' Issue 94: Maintain Question/Answers, a question selected, Add Answer: "Yes, daily", Active, OK (frmManageSurveyAnswer).
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        ' The window reads and saves through the participant manager, on the workstation's database.
+        Dim local = mServices.Sql.NewHelper()
+        local.ExecuteNonQuery("INSERT INTO STATEUSECAPTION (CAPTIONID, DESCRIPTION, ORDINALPOSITION, INUSE, REQUIRED) VALUES (941, 'Do you garden?', 0, 'N', 'NVR')")
+        Using questions As New WIC.Windows.Participant.frmManageSurveyQuestions(WIC.Security.FeatureTypeEnum.MaintainQuestionAnswers, WIC.Security.AccessVerb.View),
+              user As New Timer With {.Interval = 300}
+            questions.Show()
+            CType(questions.Controls.Find("lvwQuestions", True).Single(), ListView).Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Do you garden?").Selected = True
+            AddHandler user.Tick, Sub()
+                                      For Each answer In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.GetType().Name = "frmManageSurveyAnswer").ToList()
+                                          user.Stop()
+                                          answer.Controls.Find("txtAnswer", True).Single().Text = "Yes, daily"
+                                          CType(answer.Controls.Find("chkActive", True).Single(), CheckBox).Checked = True
+                                          CType(answer.Controls.Find("btnOK", True).Single(), Button).PerformClick()
+                                      Next
+                                  End Sub
+            user.Start()
+            CType(questions.Controls.Find("btnAddAnswer", True).Single(), Button).PerformClick()
+        End Using
+        Assert.Equal("Yes, daily Y 1", local.ExecuteScalar("SELECT DESCRIPTION || ' ' || INUSE || ' ' || SortValue FROM STATEUSECODE WHERE CAPTIONID = 941"))
+    End Sub
+
 End Class
