@@ -4,9 +4,10 @@ Imports WIC.Vendor
 
 ''' <summary>
 ''' Returned compliance buy benefits, one benefit per page of the returned benefit panel. Add:
-''' Next keeps the page's benefit and opens a page for another; Finish keeps the last page (when
-''' anything was entered on it, or when it is the only one) and saves the returned compliance buy
-''' under its parent occurrence. View pages through the saved benefits.
+''' Next keeps the page's benefit and opens a page for another; Finish asks the meeting's date and
+''' time (064 frmComplianceBuyMeeting), keeps the last page (when anything was entered on it, or
+''' when it is the only one), saves the returned compliance buy under its parent occurrence and
+''' sends its meeting letter. View pages through the saved benefits.
 ''' </summary>
 Public Class frmComplianceBuyChecksReturnedWizard
 
@@ -72,6 +73,11 @@ Public Class frmComplianceBuyChecksReturnedWizard
     Private Sub btnFinish_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFinish.Click
         Try
             mPage.FinishedButtonClicked = True
+            Using meeting As New frmComplianceBuyMeeting
+                meeting.ProgramMode = WIC.Windows.Common.FormModeTypeEnum.NewModeType
+                meeting.ReturnedComplianceBuy = mReturnedComplianceBuy
+                If meeting.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then Exit Sub
+            End Using
             ' A page left empty after Next adds nothing; the first page is always kept.
             If mReturnedComplianceBuy.ReturnedComplianceBuyChecks.Count = 0 OrElse mPage.UserMadeChanges() Then
                 If Not KeepPage() Then Exit Sub
@@ -85,6 +91,10 @@ Public Class frmComplianceBuyChecksReturnedWizard
             translator.fromXML(response, CType(activity, BusinessObject))
             ' The saved follow-up activity replaces the occurrence handed in.
             mOccurence = activity
+            Using letter As New frmSendLetters(mOccurence, mVendorInfo, VendorLetterTypeEnum.ComplianceBuyMeeting)
+                letter.ReturnedComplianceBuy = mReturnedComplianceBuy
+                letter.ShowDialog(Me)
+            End Using
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             HandleException(ex, Me.Text)

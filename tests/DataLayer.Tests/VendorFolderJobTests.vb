@@ -240,4 +240,36 @@ Public Class VendorFolderJobTests
         Assert.Equal(1L, CLng(audits))
     End Sub
 
+    ''' <summary>Issue 94: a returned compliance buy's Finish asks its meeting's date and time (064 frmComplianceBuyMeeting) into the
+    ''' returned compliance buy that the meeting letter reads.</summary>
+    <Fact>
+    Public Sub AReturnedComplianceBuysFinishAsksItsMeeting()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        Dim meeting As WIC.Windows.Vendor.frmComplianceBuyMeeting = Nothing
+        Dim finishes As Integer = 0
+        Using wizard As New VendorFolder.frmComplianceBuyChecksReturnedWizard(info) With {.Occurence = New FollowupActivity, .Mode = WIC.Windows.Common.FormModeTypeEnum.Add},
+              user As New System.Windows.Forms.Timer With {.Interval = 300}
+            ' The user presses Finish once, cancels the meeting and then the wizard (closing any message box).
+            AddHandler user.Tick, Sub()
+                                      For Each window In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible).ToList()
+                                          Dim click = Sub(name As String) window.BeginInvoke(New Action(AddressOf CType(window.Controls.Find(name, True).Single(), System.Windows.Forms.Button).PerformClick))
+                                          If TypeOf window Is WIC.Windows.Vendor.frmComplianceBuyMeeting Then
+                                              meeting = CType(window, WIC.Windows.Vendor.frmComplianceBuyMeeting)
+                                              click("btnCancel")
+                                          ElseIf window Is wizard AndAlso System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Count(Function(f) f.Visible) = 1 Then
+                                              finishes += 1
+                                              click(If(finishes = 1, "btnFinish", "btnCancel"))
+                                          ElseIf window.GetType().Name.Contains("MessageBox") Then
+                                              window.Close()
+                                          End If
+                                      Next
+                                  End Sub
+            user.Start()
+            wizard.ShowDialog()
+        End Using
+        Assert.NotNull(meeting)
+        Assert.Equal("101", meeting.ReturnedComplianceBuy.VendorId)
+    End Sub
+
 End Class
