@@ -210,6 +210,46 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("552", CType(definition.Data, VendorWithoutMonitoringReportListItems).Cast(Of VendorWithoutMonitoringReportListItem)().Single().VendorId)
     End Sub
 
+    ''' <summary>VendorList > File > Reports > Default Food Package (040 frmVendorReports): the shipped food packages are read
+    ''' with their food items in distribution items, and the distribution items the peer groups price.</summary>
+    <Fact>
+    Public Sub TheDefaultFoodPackageReportReadsThePackagesAndTheirPeerGroupPrices()
+        Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Default Food Package")
+
+        Dim data = CType(Assert.IsType(Of WIC.Windows.Vendor.DefaultFoodPackageReportDefinition)(report.Define(Date.MinValue, Date.MinValue, {})).Data, dsDefaultFoodPackageReportData)
+        Assert.Equal(3.0F, data.FoodPackageData.Single(Function(row) row.FoodPackageID = 1 AndAlso row.DistItemID = 202).DistMultiplier)
+        Assert.Equal(16.0F, data.DataByPeerGroup.Single(Function(row) row.FoodPackageID = 4 AndAlso row.PeerGroup = "1").AveragePrice)
+    End Sub
+
+    ''' <summary>VendorList > File > Reports > Vendor Violations (040 frmVendorReports, 064 frmViolationsAndSanctions): a
+    ''' violation found on a monitoring visit is read for its vendor, under the visit.</summary>
+    <Fact>
+    Public Sub AVendorsViolationIsReadForTheVendorViolationsReport()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('554', 'Elm Foods', '3')")
+        Dim visit As New MonitoringVisit With {.VendorId = "554", .MonitorResourceID = 1, .VisitDate = New Date(2026, 10, 7)}
+        visit.Violations.Add(New Violation With {.VendorId = "554", .Category = "Federal", .ViolationTypeCode = "1", .IdentifiedDate = visit.VisitDate, .SanctionPoints = 2})
+        Call New VendorServicesAgent().SaveMonitoringVisitEvent(visit.VisitDate, "Monitoring Visit", "11", visit)
+        Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendor Violations")
+
+        Using dialog = CType(report.Dialog(), WIC.Windows.Vendor.frmViolationsAndSanctions)
+            Call New Translator().fromXML(ServiceInstance.VendorServices().GetVendorViolationReportData(#10/1/2026#, #10/31/2026#, "0", "Vendors", "554"), CType(dialog.VVListItems, DRALENIA.BPDS.BusinessObjectCollection))
+
+            Dim definition = Assert.IsType(Of WIC.Windows.Vendor.VendorViolationsReportDefinition)(report.FromDialog(dialog, {}))
+            Assert.Equal("Monitoring Visit", CType(definition.Data, VendorViolationReportItems).Cast(Of VendorViolationReportItem)().Single().EventActivity)
+        End Using
+    End Sub
+
+    ''' <summary>VendorList > File > Reports > Integrity Profile (064 frmGenerateIntegrityProfile): the vendors authorized by
+    ''' the federal fiscal year's end are read for its file, with the state's code and their store's vendor type.</summary>
+    <Fact>
+    Public Sub TheIntegrityProfileReadsTheAuthorizedVendors()
+        Dim items As New TipReportListItems
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetTipReportListItems(#10/1/2025#, #9/30/2026#, "MONTHEND"), items)
+
+        Dim vendor = items.Cast(Of TipReportListItem)().Single(Function(item) item.VendorId = "101")
+        Assert.Equal("ZZ Corner Grocery R", vendor.AgencyCode & " " & vendor.VendorName & " " & vendor.VendorType)
+    End Sub
+
     ''' <summary>VF2 Event Log > Add Event > Not Approved Checks (036 frmChecksNotApproved): Reason Denied takes no more than
     ''' the 3 characters its column (REASONDENIED) holds.</summary>
     <Fact>
