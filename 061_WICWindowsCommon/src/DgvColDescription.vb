@@ -314,6 +314,14 @@ Public Class DgvColDescription
             dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
             dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.None
         End If
+        ' An AutoSize header row takes the height of its headings, two lines where one wraps, as the .NET Framework
+        ' sizes it. Mono keeps the height set (25 above), and draws a heading's lines only in 4 pixels more than the
+        ' text height its AutoResizeColumnHeadersHeight gives.
+        If dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize Then
+            Dim h As Integer = dgv.ColumnHeadersHeight
+            dgv.AutoResizeColumnHeadersHeight()
+            dgv.ColumnHeadersHeight = Math.Max(h, dgv.ColumnHeadersHeight + 4)
+        End If
     End Sub
 #End Region
 End Class

@@ -20,4 +20,21 @@ Public Class FitToContentColumnTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AnAutoSizeHeaderRowHoldsBothLinesOfItsHeadings()
+        Using form As New Form(), grid As New DataGridView()
+            form.Controls.Add(grid)
+            form.Show()
+            grid.ColumnHeadersDefaultCellStyle.WrapMode = DataGridViewTriState.True
+            grid.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
+            Dim cols As Type = GetType(WIC.Windows.Vendor.frmInvAud).GetNestedType("dgvCols", Reflection.BindingFlags.NonPublic)
+
+            WIC.Windows.Common.DgvColDescription.Setup(grid, cols, True, False, True)
+
+            Dim heading As Integer = TextRenderer.MeasureText("1st" & vbCrLf & "Storage", grid.ColumnHeadersDefaultCellStyle.Font).Height
+            ' Mono draws the second line in 4 pixels more than the two lines' height.
+            Assert.True(grid.ColumnHeadersHeight >= heading + 4, grid.ColumnHeadersHeight & " < " & heading + 4)
+        End Using
+    End Sub
+
 End Class
