@@ -1384,9 +1384,11 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('TRAININGTYPE', '3', 'Interactive Training', 3, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('TRAININGTYPE', '4', 'Special Training', 4, 'Y', 'Y', 'N');
 -- VENDORLETTERTYPE: the form letters the Letter Sent event and Send Form Letters offer (059 VendorLetterTypeEnum; the
--- letter routines of 064 LetterMailMergeGenerator merge them into their templates in Templates/: AP001.doc, AP005.doc).
+-- letter routines of 064 LetterMailMergeGenerator merge them into their templates in Templates/: AP001.doc, AP005.doc;
+-- CH023.doc, the meeting letter a returned compliance buy's Finish sends).
 INSERT INTO VENDORLETTERTYPE (LETTERTYPE, LETTERNAME, LETTERDESCRIPTION, ACTIVE) VALUES ('1', 'AP001', 'Vendor Application', 'Y');
 INSERT INTO VENDORLETTERTYPE (LETTERTYPE, LETTERNAME, LETTERDESCRIPTION, ACTIVE) VALUES ('5', 'AP005', 'Waiting List Letter', 'Y');
+INSERT INTO VENDORLETTERTYPE (LETTERTYPE, LETTERNAME, LETTERDESCRIPTION, ACTIVE) VALUES ('23', 'CH023', 'Compliance Buy Meeting', 'Y');
 -- MAILMERGEFIELDS: the fields a new letter template may hold (Create New Template, uspVendorGetMailMergeFields).
 INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('VendorId');
 INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('VendorName');

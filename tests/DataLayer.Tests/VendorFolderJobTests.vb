@@ -282,4 +282,12 @@ Public Class VendorFolderJobTests
         Assert.Equal("101", meeting.ReturnedComplianceBuy.VendorId)
     End Sub
 
+    ''' <summary>Issue 94: the meeting letter a returned compliance buy's Finish sends (frmSendLetters) shows its letter type.</summary>
+    <Fact>
+    Public Sub TheComplianceBuyMeetingLetterNamesItsType()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+
+        Assert.Equal("Compliance Buy Meeting", WIC.Windows.Vendor.frmSendLetters.GetLetterDescription(VendorLetterTypeEnum.ComplianceBuyMeeting))
+    End Sub
+
 End Class
