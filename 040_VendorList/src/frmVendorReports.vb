@@ -92,7 +92,17 @@ Namespace Global.WIC.Windows.Vendor
             New ListedReport("Vendor Violations", "Lists the vendors' violations and sanctions in a date range by vendor status and criterion.", Function() New frmViolationsAndSanctions With {.CheckFromDateGreaterThanToday = True, .CheckToDateGreaterThanToday = True}, Function(d, p) If(d.VVListItems.Count > 0, New VendorViolationsReportDefinition(d.VVListItems, p), Nothing), Function(d) d.ReportOutputDestination),
             New ListedReport("Corporate Store Listing", "Lists the stores of a corporate parent.", Function() New frmCorporateStoreListing),
             New ListedReport("Routine Monitoring Schedule", "Chooses a percentage of the vendors for routine monitoring.", Function() New frmRoutineMonitoringSchedule),
-            New ListedReport("Integrity Profile", "Writes the vendor integrity profile file of a federal fiscal year.", Function() New frmGenerateIntegrityProfile)}
+            New ListedReport("Integrity Profile", "Writes the vendor integrity profile file of a federal fiscal year.", Function() New frmGenerateIntegrityProfile),
+            New ListedReport("FIs Redeemed Within $5 of Maximum Allowed", "Lists the food instruments redeemed within five dollars of the maximum allowed in the month the date range starts in.", True, Function(f, t, p) DefineMonth(Service.GetFIRedeemed5DollarMaxReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New FIRedeemed5DollarMaxReportDefinition(d.GetReportData(), d.GetReportParameters(), d.ReportName))),
+            New ListedReport("FIs Redeemed Within 85% of Maximum Allowed", "Lists the food instruments redeemed within 85 percent of the maximum allowed in the month the date range starts in.", True, Function(f, t, p) DefineMonth(Service.GetFIRedeemed85PercentMaxReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New FIRedeemed85PercentMaxReportDefinition(d.GetReportData(), d.GetReportParameters(), d.ReportName))),
+            New ListedReport("Vendor Average More Than Peer Group Average", "Lists the vendors whose average redemption is above their peer group's in the month the date range starts in.", True, Function(f, t, p) DefineMonth(Service.GetVendorAvgMorePeerGroupAvgReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New VendorAvgMoreGroupAvgReportDefinition(d.GetReportData(), d.GetReportParameters(), d.ReportName))),
+            New ListedReport("Vendor Activity Summary", "Summarizes the vendors' redemptions in the month the date range starts in.", True, Function(f, t, p) DefineMonth(Service.GetVendorActivitySummaryReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New VendorActivitySummaryReportDefinition(d.GetReportData(), d.GetReportParameters(), d.ReportName))),
+            New ListedReport("Vendor Error Analysis", "Analyzes the vendors' errors in the month the date range starts in.", True, Function(f, t, p) DefineMonth(Service.GetVendorErrorAnalysisReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New VendorErrorAnalysisReportDefinition(d.GetReportData(), d.GetReportParameters()))),
+            New ListedReport("Small Volume Vendors", "Lists the small volume vendors of the month the date range starts in.", True, Function(f, t, p) DefineMonth(Service.GetSmallVolumeVendorReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New SmallVolumeVendorsReportDefinition(d.GetReportData(), d.GetReportParameters(), d.ReportName))),
+            New ListedReport("Overcharges", "Lists the overcharges of the month the date range starts in.", True, Function(f, t, p) DefineMonth(Service.GetOverchargesReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New OverchargesReportDefinition(d.GetReportData(), d.GetReportParameters()))),
+            New ListedReport("Percentage of Increase in FIs over Previous Month's Redemptions", "Compares the vendors' redemptions in the month the date range starts in with the months before.", True, Function(f, t, p) DefineMonth(Service.GetPercentageOfIncreaseInFIOverPrevMonthRedReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New PercentageOfIncreaseInFIOverPrevMonthRedReportDefinition(d.GetReportData(), d.GetReportParameters()))),
+            New ListedReport("Random Food Instrument Type Sample", "Samples the food instruments redeemed in the month the date range starts in.", True, Function(f, t, p) DefineMonth(Service.RandomFITypeSampleReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New RandomFITypeSampleReportDefinition(d.GetReportData(), d.GetReportParameters(), d.ReportName))),
+            New ListedReport("Low Variance Vendor Summary", "Summarizes the low variance vendors of the month the date range starts in.", True, Function(f, t, p) DefineMonth(Service.GetLowVarianceVendorSummaryReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New LowVarVndrSumReportDefinition(d.GetReportData(), d.GetReportParameters())))}
 
         Public Sub New(ByVal formIcon As Icon)
             MyBase.New()
@@ -316,6 +326,14 @@ Namespace Global.WIC.Windows.Vendor
                 If table.Rows.Count > 0 Then Return make(data)
             Next
             Return Nothing
+        End Function
+
+        ''' <summary>The definition of a month report's data the service answered (its report class's rows, parameters and
+        ''' report file), Nothing where none of its tables has a row.</summary>
+        Private Shared Function DefineMonth(ByVal xml As String, ByVal make As Func(Of WIC.Reporting.ReportData, IReportDefinition)) As IReportDefinition
+            Dim data As Object = New WIC.Reporting.ReportData
+            Call New Translator().fromXML(xml, data)
+            Return DefineData(CType(data, WIC.Reporting.ReportData).GetReportData(), Function(d) make(CType(data, WIC.Reporting.ReportData)))
         End Function
 
         Private Shared Function ReadData(ByVal data As DataSet, ByVal xml As String) As DataSet

@@ -264,4 +264,15 @@ Public Class VendorEventsAndReportsJobTests
         End Using
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports, a whole-month report (Vendor Error Analysis): the month of the From date is read by
+    ''' 059's report class, its rejection reasons among the parameters.</summary>
+    <Fact>
+    Public Sub AMonthReportIsReadForTheMonthOfItsFromDate()
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetVendorErrorAnalysisReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 12, 2026), data)
+
+        Dim parameters = CType(data, WIC.Reporting.ReportData).GetReportParameters()
+        Assert.Equal("202612 Missing signature", CStr(parameters.Single(Function(p) p.Name = "FISCALPERIOD").Value) & " " & CStr(parameters.Single(Function(p) p.Name = "REJECTIONDESC1").Value))
+    End Sub
+
 End Class

@@ -9,7 +9,7 @@
 ' of the UPC MAR calculation and its Recalculate (040 frmMARManagement, by 059's EBTMARVariables and EBTMAR), the MARs
 ' overridden (frmMAROverride, by EBTMAROverride and EBTMAR) and those waiting for approval (frmMARApproval, by EBTMARApproval).
 ' A vendor's document with its image, by date added or by occurrence (064 ctlDocumentScanning, frmDocument). A SNAP action
-' saved, answering its event (064 frmSnap).
+' saved, answering its event (064 frmSnap). The whole-month vendor reports (040 frmVendorReports) by 059's report classes.
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -429,6 +429,76 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function SaveVendorEventSNAP(ByVal xmlVendorEvent As WIC.Vendor.VendorEvent, ByVal xmlVendorEventSNAP As WIC.Vendor.VendorEventSNAP) As WIC.Vendor.VendorEvent
             Call New WIC.Vendor.VendorManager().SaveVendorEventSNAP(xmlVendorEvent, xmlVendorEventSNAP)
             Return xmlVendorEvent
+        End Function
+
+        ''' <summary>The whole-month vendor reports (040 frmVendorReports), each by its 059 report class for the month sent (its
+        ''' month as CCYYMM, and as first and last day where the class reads dates): the class's report data.</summary>
+        Public Function GetFIRedeemed5DollarMaxReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.FIRedeemed5DollarMax() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetFIRedeemed85PercentMaxReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.FIRedeemed85PercentMax() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetVendorAvgMorePeerGroupAvgReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.VendorAvgMorePeerGroupAvg() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetVendorActivitySummaryReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.VendorActivitySummary() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetHighCostFoodInstrumentsReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.HighCostFoodInstruments() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear), .StartDate = FirstDay(selectedMonth, selectedYear), .EndDate = LastDay(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetHighCostVendorSummaryByVendorReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.HighCostVendorSummaryByVendor() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear), .StartDate = FirstDay(selectedMonth, selectedYear), .EndDate = LastDay(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetHighCostVendorSummaryByFITypeReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.HighCostVendorSummaryByFIType() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear), .StartDate = FirstDay(selectedMonth, selectedYear), .EndDate = LastDay(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetVendorErrorAnalysisReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.VendorErrorAnalysis() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear), .StartDate = FirstDay(selectedMonth, selectedYear), .EndDate = LastDay(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetSmallVolumeVendorReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.SmallVolumeVendors() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear), .StartDate = FirstDay(selectedMonth, selectedYear), .EndDate = LastDay(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetOverchargesReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.Overcharges() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear), .StartDate = FirstDay(selectedMonth, selectedYear), .EndDate = LastDay(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetPercentageOfIncreaseInFIOverPrevMonthRedReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.PercentageOfIncreaseInFIOverPrevMonthRed() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear), .StartDate = FirstDay(selectedMonth, selectedYear), .EndDate = LastDay(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetLowVarianceVendorSummaryReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.LowVarianceVendorSummary() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear), .StartDate = FirstDay(selectedMonth, selectedYear), .EndDate = LastDay(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function GetPrepaymentEditCostSavingReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.PrepaymentEditCostSaving() With {.InvokedFrom = invokedFrom, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear), .StartDate = FirstDay(selectedMonth, selectedYear), .EndDate = LastDay(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
+        Public Function RandomFITypeSampleReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.RandomFISample() With {.InvokedFrom = invokedFrom}.GetReportData(CStr(selectedMonth).PadLeft(2, "0"c), CStr(selectedYear), String.Empty)
+        End Function
+
+        Private Shared Function YearMonth(ByVal month As Integer, ByVal year As Integer) As String
+            Return (year * 100 + month).ToString()
+        End Function
+
+        Private Shared Function FirstDay(ByVal month As Integer, ByVal year As Integer) As String
+            Return New Date(year, month, 1).ToString("MM/dd/yyyy")
+        End Function
+
+        Private Shared Function LastDay(ByVal month As Integer, ByVal year As Integer) As String
+            Return New Date(year, month, Date.DaysInMonth(year, month)).ToString("MM/dd/yyyy")
         End Function
 
     End Class
