@@ -275,4 +275,15 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("202612 Missing signature", CStr(parameters.Single(Function(p) p.Name = "FISCALPERIOD").Value) & " " & CStr(parameters.Single(Function(p) p.Name = "REJECTIONDESC1").Value))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Food Distribution Items - Average and Maximum Prices: 059's report class reads the
+    ''' items priced in the peer groups.</summary>
+    <Fact>
+    Public Sub TheFoodDistributionItemsPricesAreReadByPeerGroup()
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetFoodDistributionItemsPricesReportData(), data)
+
+        Dim rows = CType(data, WIC.Reporting.ReportData).GetReportData().Tables("FoodDistItemsPrices_ttx").Rows.Cast(Of DataRow)()
+        Assert.Equal("203 1, 203 2", String.Join(", ", rows.Select(Function(r) CStr(r("DistributionCode")) & " " & CStr(r("PeerGroup")))))
+    End Sub
+
 End Class

@@ -489,6 +489,18 @@ Namespace Global.WicServicesStandIn.Operations
             Return New WIC.Vendor.RandomFISample() With {.InvokedFrom = invokedFrom}.GetReportData(CStr(selectedMonth).PadLeft(2, "0"c), CStr(selectedYear), String.Empty)
         End Function
 
+        Public Function GetFoodDistributionItemsPricesReportData() As WIC.Reporting.ReportData
+            Return New WIC.Vendor.FoodDistItemsAvgMaxPrices().GetReportData()
+        End Function
+
+        Public Function GetLargeNumberFIRedeemedOutsideAreaReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal startdate As String, ByVal endDate As String) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.LargeNumberFIRedeemedOutsideArea() With {.InvokedFrom = invokedFrom, .StartDate = startdate, .EndDate = endDate}.GetReportData()
+        End Function
+
+        Public Function GetEstablishVendorPeerGroupsReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal FIType As String, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.EstablishVendorPeerGroups() With {.InvokedFrom = invokedFrom, .FIType = FIType, .SelectedYearMonth = YearMonth(selectedMonth, selectedYear), .StartDate = FirstDay(selectedMonth, selectedYear), .EndDate = LastDay(selectedMonth, selectedYear)}.GetReportData()
+        End Function
+
         Private Shared Function YearMonth(ByVal month As Integer, ByVal year As Integer) As String
             Return (year * 100 + month).ToString()
         End Function
