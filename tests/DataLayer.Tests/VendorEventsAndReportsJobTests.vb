@@ -286,4 +286,20 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("203 1, 203 2", String.Join(", ", rows.Select(Function(r) CStr(r("DistributionCode")) & " " & CStr(r("PeerGroup")))))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > High Cost Food Instruments: the month's instruments paid near their peer group's
+    ''' maximum at a vendor with enough of them are read by 059's report class (procedure GetHighCostFoodInstrument).</summary>
+    <Fact>
+    Public Sub TheHighCostFoodInstrumentsOfTheMonthAreRead()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO PEERGROUPFOODINSTTYPEPRICE (FOODINSTRUMENTTYPE, PEERGROUP, AVGPRICE, PRICE) VALUES ('93C', 1, 20, 25)")
+        For i As Integer = 1 To 10
+            central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (" & (93000 + i) & ", 70001, '930000" & i.ToString("00") & "', '93C', 24, '2026-11-" & (10 + i) & "', '101', 1)")
+        Next
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetHighCostFoodInstrumentsReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 11, 2026), data)
+
+        Dim rows = CType(data, WIC.Reporting.ReportData).GetReportData().Tables("HighCostFI_ttx").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("FOODINSTRUMENTTYPE")) = "93C").ToList()
+        Assert.Equal("10 101 4 20", rows.Count & " " & CStr(rows(0)("VENDORID")) & " " & CDbl(rows(0)("AMTOVERPEERGROUPAVG")) & " " & CDec(rows(0)("PERCENTABOVEPEERGROUPAVERAGE")))
+    End Sub
+
 End Class
