@@ -302,4 +302,19 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("10 101 4 20", rows.Count & " " & CStr(rows(0)("VENDORID")) & " " & CDbl(rows(0)("AMTOVERPEERGROUPAVG")) & " " & CDec(rows(0)("PERCENTABOVEPEERGROUPAVERAGE")))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Establish Vendor Peer Groups (064 frmGenerateEstablishVendorPeerGroups): the month's
+    ''' peer group prices of the type kept in PEERGROUPFOODINSTTYPEPRICEHIST are read with the vendors' average costs.</summary>
+    <Fact>
+    Public Sub EstablishVendorPeerGroupsReadsTheMonthsPeerGroupPrices()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO PEERGROUPFOODINSTTYPEPRICEHIST (PRICECYM, FOODINSTRUMENTTYPE, PEERGROUP, AVGPRICE, PRICE) VALUES ('202610', '93', 1, 20, 25)")
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (93100, 70001, '93100001', '93', 22, '2026-10-12', '101', 1)")
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetEstablishVendorPeerGroupsReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, "93", 10, 2026), data)
+
+        Dim table As DataTable = CType(data, WIC.Reporting.ReportData).GetReportData().Tables(0)
+        Dim peerGroup As DataRow = table.Rows(0)
+        Assert.Equal("Large stores 22 20", CStr(peerGroup(2)) & " " & CDec(peerGroup(3)) & " " & CDec(peerGroup(4)))
+    End Sub
+
 End Class
