@@ -264,4 +264,57 @@ Public Class VendorEventsAndReportsJobTests
         End Using
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports, a whole-month report (Vendor Error Analysis): the month of the From date is read by
+    ''' 059's report class, its rejection reasons among the parameters.</summary>
+    <Fact>
+    Public Sub AMonthReportIsReadForTheMonthOfItsFromDate()
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetVendorErrorAnalysisReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 12, 2026), data)
+
+        Dim parameters = CType(data, WIC.Reporting.ReportData).GetReportParameters()
+        Assert.Equal("202612 Missing signature", CStr(parameters.Single(Function(p) p.Name = "FISCALPERIOD").Value) & " " & CStr(parameters.Single(Function(p) p.Name = "REJECTIONDESC1").Value))
+    End Sub
+
+    ''' <summary>VendorList > Vendor Reports > Food Distribution Items - Average and Maximum Prices: 059's report class reads the
+    ''' items priced in the peer groups.</summary>
+    <Fact>
+    Public Sub TheFoodDistributionItemsPricesAreReadByPeerGroup()
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetFoodDistributionItemsPricesReportData(), data)
+
+        Dim rows = CType(data, WIC.Reporting.ReportData).GetReportData().Tables("FoodDistItemsPrices_ttx").Rows.Cast(Of DataRow)()
+        Assert.Equal("203 1, 203 2", String.Join(", ", rows.Select(Function(r) CStr(r("DistributionCode")) & " " & CStr(r("PeerGroup")))))
+    End Sub
+
+    ''' <summary>VendorList > Vendor Reports > High Cost Food Instruments: the month's instruments paid near their peer group's
+    ''' maximum at a vendor with enough of them are read by 059's report class (procedure GetHighCostFoodInstrument).</summary>
+    <Fact>
+    Public Sub TheHighCostFoodInstrumentsOfTheMonthAreRead()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO PEERGROUPFOODINSTTYPEPRICE (FOODINSTRUMENTTYPE, PEERGROUP, AVGPRICE, PRICE) VALUES ('93C', 1, 20, 25)")
+        For i As Integer = 1 To 10
+            central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (" & (93000 + i) & ", 70001, '930000" & i.ToString("00") & "', '93C', 24, '2026-11-" & (10 + i) & "', '101', 1)")
+        Next
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetHighCostFoodInstrumentsReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 11, 2026), data)
+
+        Dim rows = CType(data, WIC.Reporting.ReportData).GetReportData().Tables("HighCostFI_ttx").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("FOODINSTRUMENTTYPE")) = "93C").ToList()
+        Assert.Equal("10 101 4 20", rows.Count & " " & CStr(rows(0)("VENDORID")) & " " & CDbl(rows(0)("AMTOVERPEERGROUPAVG")) & " " & CDec(rows(0)("PERCENTABOVEPEERGROUPAVERAGE")))
+    End Sub
+
+    ''' <summary>VendorList > Vendor Reports > Establish Vendor Peer Groups (064 frmGenerateEstablishVendorPeerGroups): the month's
+    ''' peer group prices of the type kept in PEERGROUPFOODINSTTYPEPRICEHIST are read with the vendors' average costs.</summary>
+    <Fact>
+    Public Sub EstablishVendorPeerGroupsReadsTheMonthsPeerGroupPrices()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO PEERGROUPFOODINSTTYPEPRICEHIST (PRICECYM, FOODINSTRUMENTTYPE, PEERGROUP, AVGPRICE, PRICE) VALUES ('202610', '93', 1, 20, 25)")
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (93100, 70001, '93100001', '93', 22, '2026-10-12', '101', 1)")
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetEstablishVendorPeerGroupsReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, "93", 10, 2026), data)
+
+        Dim table As DataTable = CType(data, WIC.Reporting.ReportData).GetReportData().Tables(0)
+        Dim peerGroup As DataRow = table.Rows(0)
+        Assert.Equal("Large stores 22 20", CStr(peerGroup(2)) & " " & CDec(peerGroup(3)) & " " & CDec(peerGroup(4)))
+    End Sub
+
 End Class
