@@ -1397,7 +1397,7 @@ INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('PhysicalAddress');
 INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('PhysicalCity');
 INSERT INTO MAILMERGEFIELDS (ALIAS) VALUES ('PhysicalZipCode');
 -- VENDOR, Address, Contact and their cross references: three enrolled vendors of Capital City and an applicant that the
--- online application left (the vendor list's search, the vendor folder), each with its physical address and its owner; the keys handed out next follow them (SEQNUMBERS).
+-- online application left (the vendor list's search, the vendor folder), each with its physical address and its owner (who has the store's address as its own); the keys handed out next follow them (SEQNUMBERS).
 INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('101', 'Corner Grocery', '1001', '3', 2, 1, '001', '5555550201', '2', 'N', '2024-01-01', 'Y', 'Y', 'Y');
 INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('102', 'Main Street Market', '1002', '3', 1, 1, '001', '5555550202', '2', 'N', '2024-01-01', 'Y', 'Y', 'Y');
 INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('103', 'Capital Pharmacy', '1003', '3', 2, 2, '001', '5555550203', '2', 'N', '2024-01-01', 'Y', 'Y', 'Y');
@@ -1410,6 +1410,10 @@ INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, 
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (2, 'VENDOR', '102', 2, 'Phys', 'Y');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (3, 'VENDOR', '103', 3, 'Phys', 'Y');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (4, 'VENDOR', '104', 4, 'Phys', 'Y');
+INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (5, 'ContactXR', '1', 1, 'Phys', 'Y');
+INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (6, 'ContactXR', '2', 2, 'Phys', 'Y');
+INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (7, 'ContactXR', '3', 3, 'Phys', 'Y');
+INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (8, 'ContactXR', '4', 4, 'Phys', 'Y');
 -- A vendor's physical ZIP code as the rebate invoice reads it (049 SupplierRebateInvoiceData: VENDOR.PhysicalZipCode).
 UPDATE VENDOR SET PhysicalZipCode = (SELECT A.ZIPCode FROM AddressCrossRef X JOIN Address A ON A.AddressID = X.AddressID WHERE X.TableName = 'VENDOR' AND X.TableKey = VENDOR.VENDORID AND X.AddressType = 'Phys');
 INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (1, 'Carl', 'Corner', '5555550211');
@@ -1421,7 +1425,7 @@ INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, 
 INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active, PercentageOfType, DateAssociated, DateDisassociated) VALUES (3, 'VENDOR', 103, 3, 'Owner', 'Y', 100, '2024-01-01', '1900-01-01');
 INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active, PercentageOfType, DateAssociated, DateDisassociated) VALUES (4, 'VENDOR', 104, 4, 'Owner', 'Y', 100, '2026-11-02', '1900-01-01');
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Address', 4);
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('AddressCrossRef', 4);
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('AddressCrossRef', 8);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Contact', 4);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ContactCrossRef', 4);
 -- EVENT: each vendor's Applicant event (type 1), which the program writes with every vendor it makes (059

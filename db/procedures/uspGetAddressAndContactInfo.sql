@@ -1,6 +1,6 @@
 -- uspGetAddressAndContactInfo: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
 -- The contacts and the addresses of one record (@TableName, e.g. 'VENDOR', and its key @TableKey) through their
--- cross references, first the contacts, then the addresses, with the columns of 022 dsAddressesAndContacts
+-- cross references, first the contacts, then the addresses (its own and its contacts' of table ContactXR), with the columns of 022 dsAddressesAndContacts
 -- (SystemManager.GetAddressesAndContactsDataSet names the two results Contacts and Addresses). The type and title
 -- descriptions come from the reference dictionary (ContactType, VndTitle, AddressType), the county's from COUNTY.
 -- Parameters: @TableName varchar(10), @TableKey varchar(10)
@@ -23,4 +23,5 @@ INNER JOIN Address a ON a.AddressID = x.AddressID
 LEFT JOIN REFERENCEDICTIONARY at ON at.CATEGORY = 'AddressType' AND at.EXTERNALID = x.AddressType
 LEFT JOIN COUNTY co ON co.COUNTYCD = a.CountyCd
 WHERE x.TableName = @TableName AND x.TableKey = @TableKey
+   OR x.TableName = 'ContactXR' AND x.TableKey IN (SELECT CAST(cx.ContactCrossRefID AS varchar(10)) FROM ContactCrossRef cx WHERE cx.TableName = @TableName AND cx.TableKey = @TableKey)
 ORDER BY x.AddressCrossRefID;

@@ -290,4 +290,22 @@ Public Class VendorFolderJobTests
         Assert.Equal("Compliance Buy Meeting", WIC.Windows.Vendor.frmSendLetters.GetLetterDescription(VendorLetterTypeEnum.ComplianceBuyMeeting))
     End Sub
 
+    ''' <summary>Issue 94: a Waiting List letter sent from the folder to 104's owner at its physical address is made (frmSendLetters).</summary>
+    <Fact>
+    Public Sub AWaitingListLetterToTheOwnerAtThePhysicalAddressIsMade()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim infos As New VendorInfos
+        infos.Add(CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("104"), GetType(VendorInfo)), VendorInfo))
+        Dim definitions As New List(Of WIC.MailMerge.MailMergeReportDefinition)
+        Dim blank As String = ""
+        Dim day As Date = Today
+        Dim generator As New WIC.Windows.Vendor.LetterMailMergeGenerator(infos, definitions, Nothing, Nothing, Nothing, Nothing, Nothing, blank, day, blank)
+        generator.chkAllOwners = True
+        generator.chkPhysical = True
+
+        generator.MainLoop(VendorLetterTypeEnum.vltWaitingLetter)
+
+        Assert.True(generator.VendorLetterCount > 0)
+    End Sub
+
 End Class
