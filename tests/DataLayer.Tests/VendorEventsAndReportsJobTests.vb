@@ -317,4 +317,16 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("Large stores 22 20", CStr(peerGroup(2)) & " " & CDec(peerGroup(3)) & " " & CDec(peerGroup(4)))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Vendors With No Activity: 059's report class lists the authorized vendors with no
+    ''' instrument paid from the From date to the To date (VendorServices.VendorsWithNoActivityReportData).</summary>
+    <Fact>
+    Public Sub TheVendorsWithNoInstrumentPaidInTheDatesAreListed()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (93200, 70001, '93200001', '93', 12, '2026-09-15', '102', 1)")
+        Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendors With No Activity")
+
+        Dim definition = Assert.IsType(Of WIC.Windows.Vendor.VendorsWithNoActivityReportDefinition)(report.Define(#9/1/2026#, #9/30/2026#, {}))
+        Dim vendors = CType(definition.Data, DataSet).Tables("InactiveVendors_ttx").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("VendorID")))
+        Assert.Equal("101 103", String.Join(" ", vendors.Where(Function(v) v.Length = 3 AndAlso v.StartsWith("10"))))
+    End Sub
+
 End Class

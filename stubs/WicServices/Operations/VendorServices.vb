@@ -9,7 +9,7 @@
 ' of the UPC MAR calculation and its Recalculate (040 frmMARManagement, by 059's EBTMARVariables and EBTMAR), the MARs
 ' overridden (frmMAROverride, by EBTMAROverride and EBTMAR) and those waiting for approval (frmMARApproval, by EBTMARApproval).
 ' A vendor's document with its image, by date added or by occurrence (064 ctlDocumentScanning, frmDocument). A SNAP action
-' saved, answering its event (064 frmSnap). The whole-month vendor reports (040 frmVendorReports) by 059's report classes.
+' saved, answering its event (064 frmSnap). The whole-month vendor reports (040 frmVendorReports) by 059's report classes. Vendors With No Activity (040 frmVendorReports) by 059 VendorsWithNoActivity.
 
 Imports DRALENIA.BPDS.DataAccess
 
@@ -495,6 +495,10 @@ Namespace Global.WicServicesStandIn.Operations
 
         Public Function GetLargeNumberFIRedeemedOutsideAreaReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal startdate As String, ByVal endDate As String) As WIC.Reporting.ReportData
             Return New WIC.Vendor.LargeNumberFIRedeemedOutsideArea() With {.InvokedFrom = invokedFrom, .StartDate = startdate, .EndDate = endDate}.GetReportData()
+        End Function
+
+        Public Function VendorsWithNoActivityReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal BeginDate As Date, ByVal EndDate As Date, ByVal userName As String) As WIC.Reporting.ReportData
+            Return New WIC.Vendor.VendorsWithNoActivity() With {.InvokedFrom = invokedFrom}.GetReportData(BeginDate.ToString("MM/dd/yyyy"), EndDate.ToString("MM/dd/yyyy"), userName)
         End Function
 
         Public Function GetEstablishVendorPeerGroupsReportData(ByVal invokedFrom As WIC.Common.InvokedFromTypeEnum, ByVal FIType As String, ByVal selectedMonth As Integer, ByVal selectedYear As Integer) As WIC.Reporting.ReportData
