@@ -35,6 +35,7 @@ Namespace Global.WIC.Windows.Vendor
             Public ReadOnly Dialog As Func(Of Form)
             Public ReadOnly FromDialog As Func(Of Object, IReportParameter(), IReportDefinition)
             Public ReadOnly DestinationOf As Func(Of Object, OutputDestination)
+            Public ReadOnly Export As Func(Of Object, Boolean)
 
             Public Sub New(ByVal name As String, ByVal description As String, ByVal asksDateRange As Boolean, ByVal define As Func(Of Date, Date, IReportParameter(), IReportDefinition))
                 Me.Name = name
@@ -59,6 +60,15 @@ Namespace Global.WIC.Windows.Vendor
                 Me.New(name, description, dialog)
                 Me.FromDialog = fromDialog
                 Me.DestinationOf = destinationOf
+            End Sub
+
+            ''' <summary>
+            ''' A report whose first-commit dialog gives its dates and whose rows go to a workbook with the captions and
+            ''' formats the dialog holds (False where there are no rows).
+            ''' </summary>
+            Public Sub New(ByVal name As String, ByVal description As String, ByVal dialog As Func(Of Form), ByVal export As Func(Of Object, Boolean))
+                Me.New(name, description, dialog)
+                Me.Export = export
             End Sub
         End Class
 
@@ -107,6 +117,7 @@ Namespace Global.WIC.Windows.Vendor
             New ListedReport("Large Number of FIs Redeemed Outside Area", "Lists the vendors redeeming a large number of food instruments from outside their area in a date range.", True, Function(f, t, p) DefineMonth(Service.GetLargeNumberFIRedeemedOutsideAreaReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.ToString("MM/dd/yyyy"), t.ToString("MM/dd/yyyy")), Function(d) New LargeNumberFIRedeemedOutsideAreaReportDefinition(d.GetReportData(), d.GetReportParameters()))),
             New ListedReport("High Cost Food Instruments", "Lists the high cost food instruments of the month the date range starts in.", True, Function(f, t, p) DefineMonth(Service.GetHighCostFoodInstrumentsReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f.Month, f.Year), Function(d) New HighCostFoodInstrumentsReportDefinition(d.GetReportData(), d.GetReportParameters()))),
             New ListedReport("Vendors With No Activity", "Lists the vendors with no food instrument paid in a date range.", True, Function(f, t, p) DefineMonth(Service.VendorsWithNoActivityReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, f, t, System.Threading.Thread.CurrentPrincipal.Identity.Name), Function(d) New VendorsWithNoActivityReportDefinition(d.GetReportData(), d.GetReportParameters(), d.ReportName))),
+            New ListedReport("Peer Group Price Override", "Lists the peer group prices overridden in a date range.", Function() New frmPeerGroupPriceOverride(Nothing, "Generate Peer Group Price Override Report"), Function(d) ExportPriceOverrides(DialogDate(d, "uccFrom"), DialogDate(d, "uccTo"))),
             New ListedReport("Establish Vendor Peer Groups", "Compares the vendors' average cost of a food instrument type with their peer group's in a month.", Function() New frmGenerateEstablishVendorPeerGroups, Function(g, p) DefineMonth(Service.GetEstablishVendorPeerGroupsReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, g.FIType, g.Month, g.Year), Function(d) New EstablishVendorPeerGroupsReportDefinition(d.GetReportData(), d.GetReportParameters(), d.ReportName)), Function(g) g.ReportDestination)}
 
         Public Sub New(ByVal formIcon As Icon)
@@ -263,6 +274,8 @@ Namespace Global.WIC.Windows.Vendor
                         Else
                             ReportManager.SendReport(definition, report.DestinationOf(dialog), WIC.Shared.Settings.PrinterType.Report, PaperOrientation.Landscape)
                         End If
+                    ElseIf dialog.DialogResult = DialogResult.OK AndAlso report.Export IsNot Nothing Then
+                        If Not report.Export(dialog) Then ShowNoData()
                     ElseIf dialog.DialogResult = DialogResult.OK AndAlso report.Define IsNot Nothing Then
                         Dim definition As IReportDefinition = report.Define(dialog.CtlDateRange.StartDate, dialog.CtlDateRange.EndDate, ReportParameters(reportName))
                         If definition Is Nothing Then
@@ -339,6 +352,23 @@ Namespace Global.WIC.Windows.Vendor
             Dim data As Object = New WIC.Reporting.ReportData
             Call New Translator().fromXML(xml, data)
             Return DefineData(CType(data, WIC.Reporting.ReportData).GetReportData(), Function(d) make(CType(data, WIC.Reporting.ReportData)))
+        End Function
+
+        ''' <summary>The peer group prices overridden in the dates (the vendor agent's data call) to a workbook with the captions
+        ''' and column formats of 064 frmPeerGroupPriceOverride; False where none were overridden.</summary>
+        Public Shared Function ExportPriceOverrides(ByVal startDate As Date, ByVal endDate As Date) As Boolean
+            Dim data As DataSet = WIC.ServiceAgents.Instance.VendorServicesAgent.VendorReportPeerGroupPriceOverride(Nothing, startDate, endDate, False)
+            If data Is Nothing OrElse data.Tables.Count = 0 OrElse data.Tables(0).Rows.Count = 0 Then Return False
+            Call New WIC.Windows.Reporting.ExportToExcel().SaveAsExcel(data, "Peer Group Price Override Report", "", Microsoft.Office.Interop.Excel.XlPageOrientation.xlLandscape,
+                frmPeerGroupPriceOverride.LoadVendorPeerGroupOverRidePriceReportHeader(), WIC.LocalCache.BusinessRules.GetReportHeading(), System.Threading.Thread.CurrentPrincipal.Identity.Name,
+                frmPeerGroupPriceOverride.LoadVendorPeerGroupOverRidePriceColumnFormat(), startDate.ToString("MM/dd/yyyy") & " -" & endDate.ToString("MM/dd/yyyy"))
+            Return True
+        End Function
+
+        ''' <summary>The date of a dialog's date field (a field of the dialog's own, by its name).</summary>
+        Private Shared Function DialogDate(ByVal dialog As Object, ByVal fieldName As String) As Date
+            Dim field As Object = CType(dialog, Form).Controls.Find(fieldName, True)(0)
+            Return CDate(field.Value)
         End Function
 
         Private Shared Function ReadData(ByVal data As DataSet, ByVal xml As String) As DataSet

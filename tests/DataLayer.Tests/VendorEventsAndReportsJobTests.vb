@@ -329,4 +329,17 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("101 103", String.Join(" ", vendors.Where(Function(v) v.Length = 3 AndAlso v.StartsWith("10"))))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Peer Group Price Override (064 frmPeerGroupPriceOverride): the peer group prices
+    ''' overridden in the dates are read through the vendor agent (procedure uspVendorReportPeerGroupPriceOverride).</summary>
+    <Fact>
+    Public Sub ThePeerGroupPricesOverriddenInTheDatesAreRead()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO PEERGROUPFOODITEMHISTORY (PEERGROUP, DISTRIBUTIONITEMID, CHANGEDTTIME, AVERAGEPRICE, OVERRIDEPRICE, MAXPRICE, CREATEUSERID) VALUES ('1', 203, '20260812 10:15:00', 3.5, 3.9, 3.9, 'clinic1')")
+        Using dialog = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Peer Group Price Override").Dialog()
+            Assert.IsType(Of WIC.Windows.Vendor.frmPeerGroupPriceOverride)(dialog)
+        End Using
+
+        Dim rows = WIC.ServiceAgents.Instance.VendorServicesAgent.VendorReportPeerGroupPriceOverride(Nothing, #8/1/2026#, #8/31/2026#, False).Tables(0).Rows
+        Assert.Equal("1 Large stores 203 3.9 08/12/2026", String.Join(" ", rows(0)("PEERGROUP"), rows(0)("PEERGROUPDESCRIPTION"), rows(0)("DISTRIBUTIONITEMID"), rows(0)("OVERRIDEPRICE"), CDate(rows(0)("CHANGEDTTIME")).ToString("MM/dd/yyyy")))
+    End Sub
+
 End Class
