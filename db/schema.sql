@@ -10696,6 +10696,60 @@ CREATE VIEW V_VENDOR AS
 SELECT v.*, ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2, ad.PHYSICALCITY, ad.PHYSICALSTATECD, ad.COUNTYCD
 FROM VENDOR v LEFT JOIN v_Vendor_Addresses ad ON ad.VendorID = v.VENDORID;
 
+-- V_HIGH_COST_FOODINSTRUMENT_SUMMARY_BYVENDOR, _BYFITYPE: the query text of the High Cost Vendor Summary reports (059
+-- HighCostVendorSummaryByVendor / ByFIType.GetDataset, from 040 frmVendorReports; the caller fills STARTDATE and ENDDATE,
+-- MM/dd/yyyy, and the state's VNDR_HICOST_VNDR_SUM_AVG_PRICE_DIFF and VNDR_HICOST_VNDR_SUM_MIN_NUM_FI): each vendor's
+-- instruments of a type paid in the dates, at least the fewest, whose average paid is at least the percent above its
+-- peer group's average price of the type (PEERGROUPFOODINSTTYPEPRICE), ranked in the peer group and type by that average,
+-- shared where the vendor is associated with two or more local agencies (VENDORLAASSOCIATION).
+CREATE VIEW V_HIGH_COST_FOODINSTRUMENT_SUMMARY_BYVENDOR AS
+SELECT 'SELECT h.PeerGroup, h.PeerGroupDesc, h.VendorId, h.VendorDesc, h.FoodInstrumentType,
+ RANK() OVER (PARTITION BY h.PeerGroup, h.FoodInstrumentType ORDER BY h.AVGPRICE DESC) AS Rank, h.FINo, h.TotalVal, h.AVGPRICE, h.PeerGroupAvg,
+ CASE WHEN (SELECT COUNT(*) FROM VENDORLAASSOCIATION la WHERE la.VENDORID = h.VendorId) >= 2 THEN ''Y'' ELSE ''N'' END AS SHARED
+FROM (SELECT CAST(fi.PEERGROUP AS varchar(2)) AS PeerGroup, pg.DESCRIPTION AS PeerGroupDesc, fi.VENDORID AS VendorId, v.TRADENAME AS VendorDesc,
+  fi.FOODINSTRUMENTTYPE AS FoodInstrumentType, COUNT(*) AS FINo, SUM(fi.PAIDAMT) AS TotalVal, ROUND(SUM(fi.PAIDAMT) / COUNT(*), 2) AS AVGPRICE,
+  p.AVGPRICE AS PeerGroupAvg
+ FROM FOODINSTRUMENT fi JOIN VENDOR v ON v.VENDORID = fi.VENDORID JOIN PEERGROUP pg ON pg.PEERGROUP = fi.PEERGROUP
+ JOIN PEERGROUPFOODINSTTYPEPRICE p ON p.FOODINSTRUMENTTYPE = fi.FOODINSTRUMENTTYPE AND p.PEERGROUP = fi.PEERGROUP
+ WHERE CAST(fi.PAIDDATE AS DATE) BETWEEN ''STARTDATE'' AND ''ENDDATE'' AND fi.PAIDAMT > 0
+ GROUP BY fi.PEERGROUP, pg.DESCRIPTION, fi.VENDORID, v.TRADENAME, fi.FOODINSTRUMENTTYPE, p.AVGPRICE) h
+WHERE h.FINo >= MINFIDEFINEDINSTATEBUSINESSRULE AND h.PeerGroupAvg > 0 AND h.AVGPRICE >= h.PeerGroupAvg * (100.0 + PERCENTAGEDEFINEDINSBR) / 100
+ORDER BY h.PeerGroup, h.VendorId, h.FoodInstrumentType' AS SQLTEXT;
+
+CREATE VIEW V_HIGH_COST_FOODINSTRUMENT_SUMMARY_BYFITYPE AS
+SELECT 'SELECT h.PeerGroup, h.PeerGroupDesc, h.FoodInstrumentType, h.VendorId, h.VendorDesc,
+ CASE WHEN (SELECT COUNT(*) FROM VENDORLAASSOCIATION la WHERE la.VENDORID = h.VendorId) >= 2 THEN ''Y'' ELSE ''N'' END AS SHARED,
+ RANK() OVER (PARTITION BY h.PeerGroup, h.FoodInstrumentType ORDER BY h.AVGPRICE DESC) AS Rank, h.FINo, h.TotalVal, h.AVGPRICE, h.PeerGroupAvg,
+ ROUND((h.AVGPRICE - h.PeerGroupAvg) * 100 / h.PeerGroupAvg, 2) AS PctDiff
+FROM (SELECT CAST(fi.PEERGROUP AS varchar(2)) AS PeerGroup, pg.DESCRIPTION AS PeerGroupDesc, fi.VENDORID AS VendorId, v.TRADENAME AS VendorDesc,
+  fi.FOODINSTRUMENTTYPE AS FoodInstrumentType, COUNT(*) AS FINo, SUM(fi.PAIDAMT) AS TotalVal, ROUND(SUM(fi.PAIDAMT) / COUNT(*), 2) AS AVGPRICE,
+  p.AVGPRICE AS PeerGroupAvg
+ FROM FOODINSTRUMENT fi JOIN VENDOR v ON v.VENDORID = fi.VENDORID JOIN PEERGROUP pg ON pg.PEERGROUP = fi.PEERGROUP
+ JOIN PEERGROUPFOODINSTTYPEPRICE p ON p.FOODINSTRUMENTTYPE = fi.FOODINSTRUMENTTYPE AND p.PEERGROUP = fi.PEERGROUP
+ WHERE CAST(fi.PAIDDATE AS DATE) BETWEEN ''STARTDATE'' AND ''ENDDATE'' AND fi.PAIDAMT > 0
+ GROUP BY fi.PEERGROUP, pg.DESCRIPTION, fi.VENDORID, v.TRADENAME, fi.FOODINSTRUMENTTYPE, p.AVGPRICE) h
+WHERE h.FINo >= MINFIDEFINEDINSTATEBUSINESSRULE AND h.PeerGroupAvg > 0 AND h.AVGPRICE >= h.PeerGroupAvg * (100.0 + PERCENTAGEDEFINEDINSBR) / 100
+ORDER BY h.PeerGroup, h.FoodInstrumentType, Rank, h.VendorId' AS SQLTEXT;
+
+-- V_PREPAYMENT_EDIT_COST_SAVINGS: the query text of the Pre-Payment Edit Cost Savings report (059 PrepaymentEditCostSaving
+-- .GetDataset, from 040 frmVendorReports; the caller fills STARTDT and ENDDT): the instruments paid in the dates (more than 0)
+-- that the pre-payment edit rejected (FOODINSTRUMENTREJECTION), with their amounts presented and paid and their maximum, the
+-- sum of the maximum prices of their items in their peer group in force at the end (PEERGROUPFOODITEMHISTORY).
+CREATE VIEW V_PREPAYMENT_EDIT_COST_SAVINGS AS
+SELECT 'SELECT CAST(fi.PEERGROUP AS varchar(2)) AS Peer_Group, pg.DESCRIPTION AS Peer_Description, fi.VENDORID AS Vendor_Code,
+ CAST(fi.FOODINSTRUMENTID AS varchar(8)) AS FI_Number, fi.FOODINSTRUMENTTYPE AS FI_Type, fi.PRESENTMENTAMT AS Presentment_Amount,
+ fi.PAIDAMT AS Actual_Amount, m.Maximum_Amount
+FROM FOODINSTRUMENT fi JOIN PEERGROUP pg ON pg.PEERGROUP = fi.PEERGROUP
+JOIN (SELECT fii.FOODINSTRUMENTID, SUM(ph.MAXPRICE) AS Maximum_Amount
+ FROM FOODINSTRUMENTITEM fii JOIN FOODINSTRUMENT f ON f.FOODINSTRUMENTID = fii.FOODINSTRUMENTID
+ JOIN PEERGROUPFOODITEMHISTORY ph ON ph.PEERGROUP = f.PEERGROUP AND ph.DISTRIBUTIONITEMID = fii.DISTRIBUTIONITEMID
+ WHERE CONVERT(datetime, ph.CHANGEDTTIME) = (SELECT MAX(CONVERT(datetime, h.CHANGEDTTIME)) FROM PEERGROUPFOODITEMHISTORY h
+  WHERE h.PEERGROUP = ph.PEERGROUP AND h.DISTRIBUTIONITEMID = ph.DISTRIBUTIONITEMID AND CONVERT(datetime, h.CHANGEDTTIME) <= ''ENDDT'')
+ GROUP BY fii.FOODINSTRUMENTID) m ON m.FOODINSTRUMENTID = fi.FOODINSTRUMENTID
+WHERE CAST(fi.PAIDDATE AS DATE) BETWEEN ''STARTDT'' AND ''ENDDT'' AND fi.PAIDAMT > 0
+ AND EXISTS (SELECT 1 FROM FOODINSTRUMENTREJECTION r WHERE r.FOODINSTRUMENTID = fi.FOODINSTRUMENTID)
+ORDER BY fi.PEERGROUP, fi.VENDORID, fi.FOODINSTRUMENTID' AS SQLTEXT;
+
 -- v_Owner (059 VendorManager GetOwner, GetOwners, GetVendorOwners; 066 frmOwners): each vendor's owner (ContactCrossRef of
 -- table VENDOR, type Owner, which 064 frmOwnerInfo writes) with its contact, its physical address (AddressCrossRef of
 -- table ContactXR, type Phys) and the vendor's trade name.

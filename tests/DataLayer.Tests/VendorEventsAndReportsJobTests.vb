@@ -317,4 +317,22 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("Large stores 22 20", CStr(peerGroup(2)) & " " & CDec(peerGroup(3)) & " " & CDec(peerGroup(4)))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > High Cost Vendor Summary by Vendor and by Food Instrument Type: the vendors whose
+    ''' average paid for a type in the month of the From date is the state's percent above their peer group's average, with
+    ''' the fewest instruments or more, are read by 059's report classes from the query text of their views.</summary>
+    <Fact>
+    Public Sub TheHighCostVendorSummariesListTheVendorsAboveTheirPeerGroupsAverage()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO PEERGROUPFOODINSTTYPEPRICE (FOODINSTRUMENTTYPE, PEERGROUP, AVGPRICE, PRICE) VALUES ('95A', 1, 20, 25)")
+        For i As Integer = 1 To 20
+            central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (" & (95000 + i) & ", 70001, '950000" & i.ToString("00") & "', '95A', " & If(i <= 10, "23", "21") & ", '2026-09-" & (i + 5).ToString("00") & "', '" & If(i <= 10, "102", "104") & "', 1)")
+        Next
+
+        For Each name As String In {"High Cost Vendor Summary by Vendor", "High Cost Vendor Summary by Food Instrument Type"}
+            Dim definition As Object = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = name).Define(#9/1/2026#, #9/15/2026#, {})
+            Dim rows = CType(definition.Data, DataSet).Tables(0).Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("FoodInstrumentType")) = "95A")
+            Assert.Equal("102 Main Street Market 10 23 20 1", String.Join(", ", rows.Select(Function(r) r("VendorId") & " " & r("VendorDesc") & " " & r("FINo") & " " & r("AVGPRICE") & " " & r("PeerGroupAvg") & " " & r("Rank"))))
+        Next
+    End Sub
+
 End Class
