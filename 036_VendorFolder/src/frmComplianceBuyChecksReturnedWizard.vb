@@ -72,13 +72,12 @@ Public Class frmComplianceBuyChecksReturnedWizard
 
     Private Sub btnFinish_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFinish.Click
         Try
-            mPage.FinishedButtonClicked = True
             Using meeting As New frmComplianceBuyMeeting
                 meeting.ProgramMode = WIC.Windows.Common.FormModeTypeEnum.NewModeType
                 meeting.ReturnedComplianceBuy = mReturnedComplianceBuy
                 If meeting.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             End Using
-            ' A page left empty after Next adds nothing; the first page is always kept.
+            ' A page left empty after Next adds nothing; the first page is always kept, and its benefit number is required.
             If mReturnedComplianceBuy.ReturnedComplianceBuyChecks.Count = 0 OrElse mPage.UserMadeChanges() Then
                 If Not KeepPage() Then Exit Sub
             End If

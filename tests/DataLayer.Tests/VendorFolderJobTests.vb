@@ -282,6 +282,39 @@ Public Class VendorFolderJobTests
         Assert.Equal("101", meeting.ReturnedComplianceBuy.VendorId)
     End Sub
 
+    ''' <summary>Issue 94: Finish on the empty first benefit page of a returned compliance buy, its meeting given, asks for the
+    ''' benefit number (the page's own check) and stops at no conversion of the empty number.</summary>
+    <Fact>
+    Public Sub FinishOnTheEmptyFirstBenefitPageAsksForTheBenefitNumber()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        Dim shown As New List(Of String)
+        Dim finishes As Integer = 0
+        Using wizard As New VendorFolder.frmComplianceBuyChecksReturnedWizard(info) With {.Occurence = New FollowupActivity, .Mode = WIC.Windows.Common.FormModeTypeEnum.Add},
+              user As New System.Windows.Forms.Timer With {.Interval = 300}
+            ' The user presses Finish once, gives the meeting 10:30 AM, reads each message and then cancels the wizard.
+            AddHandler user.Tick, Sub()
+                                      For Each window In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible).ToList()
+                                          Dim click = Sub(name As String) window.BeginInvoke(New Action(AddressOf CType(window.Controls.Find(name, True).Single(), System.Windows.Forms.Button).PerformClick))
+                                          If TypeOf window Is WIC.Windows.Vendor.frmComplianceBuyMeeting Then
+                                              CType(window.Controls.Find("umeMeetingTime", True).Single(), WIC.Windows.Common.UltraMaskedEditControl).Value = "10:30 AM"
+                                              click("btnOK")
+                                          ElseIf window.GetType().Name.Contains("MessageBox") Then
+                                              shown.Add(CStr(window.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(window)))
+                                              window.Close()
+                                          ElseIf window Is wizard AndAlso System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Count(Function(f) f.Visible) = 1 Then
+                                              finishes += 1
+                                              click(If(finishes = 1, "btnFinish", "btnCancel"))
+                                          End If
+                                      Next
+                                  End Sub
+            user.Start()
+            wizard.ShowDialog()
+        End Using
+        Assert.DoesNotContain(shown, Function(m) m.Contains("DBNull"))
+        Assert.Contains(shown, Function(m) m.Contains("Benefit Number"))
+    End Sub
+
     ''' <summary>Issue 94: the meeting letter a returned compliance buy's Finish sends (frmSendLetters) shows its letter type.</summary>
     <Fact>
     Public Sub TheComplianceBuyMeetingLetterNamesItsType()
