@@ -1402,10 +1402,10 @@ INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, 
 INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('102', 'Main Street Market', '1002', '3', 1, 1, '001', '5555550202', '2', 'N', '2024-01-01', 'Y', 'Y', 'Y');
 INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('103', 'Capital Pharmacy', '1003', '3', 2, 2, '001', '5555550203', '2', 'N', '2024-01-01', 'Y', 'Y', 'Y');
 INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS, PEERGROUP, STORETYPEID, HEALTHCOUNTYCD, TELEPHONE, OWNERSHIPSTRUCTURE, EBT, AUTHORIZATIONDATE, OPENREQUIREDHOURS, ELECTRONICSCANNERS, RECOGNIZEWICFOODS) VALUES ('104', 'Riverside Foods', NULL, '1', 1, 1, '001', '5555550204', '2', 'N', NULL, 'Y', 'Y', 'Y');
-INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (1, '20 Main Street', 'Capital City', 'ZZ', '99002', '0001', '001');
-INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (2, '45 Main Street', 'Capital City', 'ZZ', '99002', '0001', '001');
-INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (3, '3 State Street', 'Capital City', 'ZZ', '99001', '0001', '001');
-INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (4, '8 River Road', 'Capital City', 'ZZ', '99002', '0001', '001');
+INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (1, '20 Main Street', 'Capital City', 'ZZ', '990020000', '0001', '001');
+INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (2, '45 Main Street', 'Capital City', 'ZZ', '990020000', '0001', '001');
+INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (3, '3 State Street', 'Capital City', 'ZZ', '990010000', '0001', '001');
+INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode, LegalMunicipalityID, CountyCd) VALUES (4, '8 River Road', 'Capital City', 'ZZ', '990020000', '0001', '001');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (1, 'VENDOR', '101', 1, 'Phys', 'Y');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (2, 'VENDOR', '102', 2, 'Phys', 'Y');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (3, 'VENDOR', '103', 3, 'Phys', 'Y');

@@ -479,8 +479,8 @@ Public NotInheritable Class ctlAddressManager
             If mSavesToDatabase Then
                 ' While the box was checked, the row carried the AddressID copied from
                 ' PhysAddress. When it is unchecked by save time, the ID is reset to 0 so the
-                ' saved row no longer carries it. The host sets mOldCheckedValue through
-                ' OldCheckedValue.
+                ' saved row no longer carries it. Checking the box, or the host through
+                ' OldCheckedValue, sets mOldCheckedValue.
                 If mOldCheckedValue = True And chkSameAsPhysical.Checked = False Then
                     mWorkingTable.Item(0).AddressID = CStr(0)
                 End If
@@ -746,6 +746,7 @@ Public NotInheritable Class ctlAddressManager
 
                 Me.Address = taAddresses
             End If
+            mOldCheckedValue = True
             EnableControls(False)
         Else
             EnableControls(True)

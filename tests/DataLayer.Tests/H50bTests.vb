@@ -55,4 +55,63 @@ Public Class H50bTests
         Assert.Equal({"1:20 Main Street:99002", "2:45 Main Street:99002"}, found.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) r("AddressID") & ":" & r("Address1") & ":" & CStr(r("ZIPCode")).Substring(0, 5)))
     End Sub
 
+    ''' <summary>
+    ''' VF1 (h95e): the shipped vendor addresses hold their ZIP as the address manager writes it, nine digits, which
+    ''' its ZIP box (061 ZipControl) takes unchanged at OK (a five-digit 99002 was refused: 'The ZIP must have 5 or 9 digits').
+    ''' </summary>
+    <Fact>
+    Public Sub TheShippedVendorAddressesZipPassesTheAddressBox()
+        WIC.ServiceAgents.ServiceInstance.SystemServices().Url = mServices.Url & "Wic.Services/SystemService.asmx"
+        Dim found = CType(WIC.Common.Utilities.FromXMLToObject(WIC.ServiceAgents.ServiceInstance.SystemServices().LookupAddress("Main", "", "", "", ""), GetType(DataSet)), DataSet)
+        Using zip As New WIC.Windows.Common.ZipControl()
+            zip.Text = CStr(found.Tables(0).Rows(0)("ZIPCode"))
+            Assert.True(zip.IsValid())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VF1 (h95e): the owner's phone (064 frmOwnerInfo: mask 999-999-9999, DataMode Raw, bound by Text) gives its digits
+    ''' to the contact row (it gave "555-555-0219", cut to "555-555-02" by the ten-character column).
+    ''' </summary>
+    <Fact>
+    Public Sub AnOwnersPhoneBoundByTextGivesItsDigits()
+        Using phone As New Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEdit()
+            phone.EditAs = Infragistics.Win.UltraWinMaskedEdit.EditAsType.String
+            phone.InputMask = "999-999-9999"
+            phone.DataMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw
+            phone.DisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.IncludeBoth
+            phone.Text = "5555550219"
+            Assert.Equal("5555550219", phone.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' VF1 (h95e): a vendor's mailing address (061 ctlAddressManager), Same as Physical ticked then unticked, is saved
+    ''' as an address of its own (it was saved over the physical address, keeping its record number).
+    ''' </summary>
+    <Fact>
+    Public Sub AMailingAddressUntickedFromPhysicalIsSavedApart()
+        WIC.ServiceAgents.ServiceInstance.SystemServices().Url = mServices.Url & "Wic.Services/SystemService.asmx"
+        Dim ds As New WIC.Utilities.dsAddressesAndContacts
+        Dim phys = ds.Addresses.NewAddressesRow()
+        phys.AddressID = 3 : phys.AddressCrossRefID = 3 : phys.TableName = "VENDOR" : phys.TableKey = "103" : phys.AddressType = "Phys"
+        phys.Address1 = "3 State Street" : phys.City = "Capital City" : phys.StateCd = "ZZ" : phys.ZIPCode = "990010000"
+        ds.Addresses.AddAddressesRow(phys)
+        ds.AcceptChanges()
+        Dim mail = ds.Addresses.NewAddressesRow()
+        mail.TableName = "VENDOR" : mail.TableKey = "103" : mail.AddressType = "Mail"
+        Using form As New DRALENIA.BPDS.Windows.Forms.Form(), manager As New WIC.Windows.Common.ctlAddressManager()
+            form.Controls.Add(manager)
+            manager.PhysAddress = phys
+            manager.DisplayType = WIC.Windows.Common.ctlAddressManager.DisplayTypes.VendorMailingAddress
+            manager.Address = mail
+            Dim same = CType(manager.Controls.Find("chkSameAsPhysical", True).Single(), System.Windows.Forms.CheckBox)
+            same.Checked = True
+            same.Checked = False
+            manager.Controls.Find("umeZip", True).Single().Text = "990010000"
+            manager.Verify()
+            Assert.NotEqual("3", CStr(manager.Address.AddressID))
+        End Using
+    End Sub
+
 End Class

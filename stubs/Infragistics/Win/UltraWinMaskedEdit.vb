@@ -118,7 +118,20 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
             If a.TextHAlign <> HAlign.Default Then TextAlign = Appearance.ToHorizontal(a.TextHAlign)
         End Sub
 
+        Private mDataMode As MaskMode
+        Private mDataModeSet As Boolean
+
+        ' How Text and Value give a text mask's input. Once set (frmOwnerInfo's Raw phone and SSN), Text follows it,
+        ' as in the masked editor; left unset, Text keeps its literals.
         Public Property DataMode() As MaskMode
+            Get
+                Return mDataMode
+            End Get
+            Set(ByVal value As MaskMode)
+                mDataMode = value
+                mDataModeSet = True
+            End Set
+        End Property
         Public Property DisplayMode() As MaskMode
         Public Property ClipMode() As MaskMode
         Public Property PadChar() As Char = " "c
@@ -300,6 +313,7 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
                 ' A number edited in a digit mask ("$9999999999.99") leaves out the positions not typed in, as the
                 ' masked editor does ("$123456."), where the masked box shows them as blanks.
                 If IsNumeric AndAlso mKind = MaskKind.Text Then Return MyBase.Text.Replace(" ", "")
+                If mDataModeSet AndAlso mKind = MaskKind.Text Then Return GetText(mDataMode)
                 Return MyBase.Text
             End Get
             Set(ByVal value As String)
