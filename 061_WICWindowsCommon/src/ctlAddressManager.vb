@@ -123,6 +123,8 @@ Public NotInheritable Class ctlAddressManager
                 Next
             End If
             Me.BindingContext(Me.mWorkingTable).Position = 1
+            ' Mono's boxes keep their old text when the one-row table is refilled at the same position.
+            CType(Me.BindingContext(Me.mWorkingTable), CurrencyManager).Refresh()
         End Set
     End Property
 

@@ -86,8 +86,8 @@ Public Class H50bTests
     End Sub
 
     ''' <summary>
-    ''' VF1 (h95e): a vendor's mailing address (061 ctlAddressManager), Same as Physical ticked then unticked, is saved
-    ''' as an address of its own (it was saved over the physical address, keeping its record number).
+    ''' VF1 (h95e): a vendor's mailing address (061 ctlAddressManager), Same as Physical ticked, shows the physical address
+    ''' (it showed nothing); unticked, it is saved as an address of its own (it was saved over the physical address).
     ''' </summary>
     <Fact>
     Public Sub AMailingAddressUntickedFromPhysicalIsSavedApart()
@@ -107,6 +107,7 @@ Public Class H50bTests
             manager.Address = mail
             Dim same = CType(manager.Controls.Find("chkSameAsPhysical", True).Single(), System.Windows.Forms.CheckBox)
             same.Checked = True
+            Assert.Equal("3 State Street", manager.Controls.Find("txtAddress1", True).Single().Text)
             same.Checked = False
             manager.Controls.Find("umeZip", True).Single().Text = "990010000"
             manager.Verify()
