@@ -10087,24 +10087,6 @@ CREATE TABLE VQSRESPONSE (
 CREATE VIEW V_ACTIONDATES AS
 SELECT EVENTFOLLOWUPID, DAYS FROM ACTIONDATES;
 
--- V_AUTHORIZED_VENDORS (a view in the product; a table here): Mapping/AuthorizedVendorListItemMapping.vb
-CREATE TABLE V_AUTHORIZED_VENDORS (
-    VendorId varchar(6) NULL,
-    AgencyId varchar(3) NULL,
-    AgencyName varchar(50) NULL,
-    VendorName varchar(50) NULL,
-    PhysicalAddress1 varchar(50) NULL,
-    PhysicalAddress2 varchar(50) NULL,
-    PhysicalCity varchar(30) NULL,
-    PhysicalZipCode varchar(9) NULL,
-    EnrollmentDate datetime NULL,
-    WICCONTACTTITLE varchar(20) NULL,
-    WICCONTACTSALUTATION varchar(20) NULL,
-    WICCONTACTLASTNAME varchar(25) NULL,
-    WICCONTACTFIRSTNAME varchar(20) NULL,
-    TELEPHONE varchar(10) NULL
-);
-
 -- V_AveActualPriceComparison (a view in the product; a table here): Mapping/AveActualPriceComparisonMapping.vb
 CREATE TABLE V_AveActualPriceComparison (
     PeerGroup varchar(50) NULL,
@@ -10146,21 +10128,6 @@ LEFT JOIN AddressCrossRef mx ON mx.TableName = 'CorpPrnt' AND mx.TableKey = cp.C
 LEFT JOIN Address ma ON ma.AddressID = mx.AddressID
 LEFT JOIN AddressCrossRef bx ON bx.TableName = 'CorpPrnt' AND bx.TableKey = cp.CORPORATEPARENTID AND bx.AddressType = 'Bank'
 LEFT JOIN Address ba ON ba.AddressID = bx.AddressID;
-
--- V_CORPORATE_STORES (a view in the product; a table here): Mapping/CorporateStoreMapping.vb
-CREATE TABLE V_CORPORATE_STORES (
-    VendorId varchar(6) NULL,
-    VendorName varchar(50) NULL,
-    PHYSICALADDRESS1 varchar(50) NULL,
-    PHYSICALADDRESS2 varchar(50) NULL,
-    PHYSICALCITY varchar(30) NULL,
-    PHYSICALZIPCODE varchar(9) NULL,
-    CorporateParentId int NULL,
-    CorporareParentName varchar(50) NULL,
-    MonthOfRedemption varchar(6) NULL,
-    NumFIRedeemed int NULL,
-    AmountOfFIRedeemed decimal(18,2) NULL
-);
 
 -- V_EOD_BANKING_NEW_FI_ISSUANCE (a view in the product; a table here): Mapping/NewFIIssuanceMapping.vb
 CREATE TABLE V_EOD_BANKING_NEW_FI_ISSUANCE (
@@ -10212,20 +10179,6 @@ CREATE TABLE V_EOD_STAMP_ISSUANCE (
     StampIssuanceId int NULL,
     EffectiveDate datetime NULL,
     BankTermDate datetime NULL
-);
-
--- V_EVENTFOLLOWUP_ACTIONDATE (a view in the product; a table here): Mapping/FAEventActionDateListItemMapping.vb
-CREATE TABLE V_EVENTFOLLOWUP_ACTIONDATE (
-    VENDORID varchar(6) NULL,
-    TRADENAME varchar(50) NULL,
-    PHYSICALADDRESS1 varchar(50) NULL,
-    PHYSICALADDRESS2 varchar(50) NULL,
-    PHYSICALCITY varchar(30) NULL,
-    PHYSICALZIPCODE varchar(9) NULL,
-    EVENTFOLLOWUP varchar(135) NULL,
-    TYPE int NULL,
-    ACTIONDATE datetime NULL,
-    PHYSICALSTATECD varchar(2) NULL
 );
 
 -- V_FOODBASKETITEMS: Mapping/FoodBasketItemMapping.vb (059 VendorManager GetFoodBasketItems: 040 Peer Group Pricing's
@@ -10332,20 +10285,6 @@ CREATE TABLE V_REDEMPTION_HISTORY (
     MonthOfRedemption varchar(6) NULL,
     NumFIRedeemed int NULL,
     AmountOfFIRedeemed decimal(18,2) NULL
-);
-
--- V_ROUTINE_MONITORING_SCHEDULE (a view in the product; a table here): Mapping/RoutineMonitoringReportListItemMapping.vb
-CREATE TABLE V_ROUTINE_MONITORING_SCHEDULE (
-    VendorId varchar(6) NULL,
-    VendorName varchar(50) NULL,
-    PHYSICALADDRESS1 varchar(50) NULL,
-    PHYSICALADDRESS2 varchar(50) NULL,
-    PHYSICALCITY varchar(30) NULL,
-    PHYSICALZIPCODE varchar(9) NULL,
-    Staff varchar(10) NULL,
-    IsPrimaryAgency varchar(1) NULL,
-    AgencyName varchar(50) NULL,
-    CURRENTSTATUS varchar(1) NULL
 );
 
 -- V_STATE_REGISTRATION_LISTING (a view in the product; a table here): Mapping/StateRegistrationListItemMapping.vb
@@ -10689,6 +10628,59 @@ SELECT CAST(x.TableKey AS varchar(6)) AS VendorID, a.Address1 AS PHYSICALADDRESS
        a.City AS PHYSICALCITY, a.StateCd AS PHYSICALSTATECD, a.ZIPCode AS PHYSICALZIPCODE, a.CountyCd AS COUNTYCD
 FROM AddressCrossRef x JOIN Address a ON a.AddressID = x.AddressID
 WHERE x.TableName = 'VENDOR' AND x.AddressType = 'Phys';
+
+-- V_AUTHORIZED_VENDORS: Mapping/AuthorizedVendorListItemMapping.vb (040 Vendor Reports > Authorized Vendors): each vendor
+-- authorized (AUTHORIZATIONDATE) and enrolled (status 3) with its primary local agency (VENDORLAASSOCIATION), physical
+-- address (v_Vendor_Addresses), store contact (ContactCrossRef WICContact) and telephone.
+CREATE VIEW V_AUTHORIZED_VENDORS AS
+SELECT v.VENDORID AS VendorId, la.AGENCYID AS AgencyId, ag.NAME AS AgencyName, v.TRADENAME AS VendorName,
+       ad.PHYSICALADDRESS1 AS PhysicalAddress1, ad.PHYSICALADDRESS2 AS PhysicalAddress2, ad.PHYSICALCITY AS PhysicalCity,
+       ad.PHYSICALZIPCODE AS PhysicalZipCode, v.AUTHORIZATIONDATE AS EnrollmentDate, x.Title AS WICCONTACTTITLE,
+       c.Salutation AS WICCONTACTSALUTATION, c.LastName AS WICCONTACTLASTNAME, c.FirstName AS WICCONTACTFIRSTNAME, v.TELEPHONE
+FROM VENDOR v
+LEFT JOIN v_Vendor_Addresses ad ON ad.VendorID = v.VENDORID
+LEFT JOIN VENDORLAASSOCIATION la ON la.VENDORID = v.VENDORID AND la.PRIMARYAGENCY = 'Y'
+LEFT JOIN AGENCY ag ON ag.AGENCYID = la.AGENCYID
+LEFT JOIN ContactCrossRef x ON x.TableName = 'VENDOR' AND CAST(x.TableKey AS varchar(6)) = v.VENDORID AND UPPER(x.ContactType) = 'WICCONTACT'
+LEFT JOIN Contact c ON c.ContactID = x.ContactID
+WHERE v.CURRENTSTATUS = '3' AND v.AUTHORIZATIONDATE IS NOT NULL;
+
+-- V_CORPORATE_STORES: Mapping/CorporateStoreMapping.vb (064 frmCorporateStoreListing): each store of a corporate parent
+-- (VENDOR.CORPORATEPARENTID) with its physical address (v_Vendor_Addresses), a row a month (MMYYYY) of the food
+-- instruments paid at it with their count and amount, or one row with no month where none were paid.
+CREATE VIEW V_CORPORATE_STORES AS
+SELECT v.VENDORID AS VendorId, v.TRADENAME AS VendorName, ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2, ad.PHYSICALCITY,
+       ad.PHYSICALZIPCODE, v.CORPORATEPARENTID AS CorporateParentId, cp.NAME AS CorporareParentName,
+       r.MonthOfRedemption, r.NumFIRedeemed, CAST(r.AmountOfFIRedeemed AS decimal(18,2)) AS AmountOfFIRedeemed
+FROM VENDOR v
+JOIN CORPORATEPARENT cp ON cp.CORPORATEPARENTID = v.CORPORATEPARENTID
+LEFT JOIN v_Vendor_Addresses ad ON ad.VendorID = v.VENDORID
+LEFT JOIN (SELECT VENDORID, strftime('%m%Y', PAIDDATE) AS MonthOfRedemption, COUNT(*) AS NumFIRedeemed, SUM(PAIDAMT) AS AmountOfFIRedeemed
+           FROM FOODINSTRUMENT WHERE PAIDDATE IS NOT NULL AND PAIDAMT > 0
+           GROUP BY VENDORID, strftime('%m%Y', PAIDDATE)) r ON r.VENDORID = v.VENDORID;
+
+-- V_EVENTFOLLOWUP_ACTIONDATE: Mapping/FAEventActionDateListItemMapping.vb (040 Vendor Reports > Action Date Due): each
+-- vendor event and follow-up activity with an action date, its type's description (REFERENCEDICTIONARY EVENTTYPE) and
+-- the vendor's trade name and physical address (v_Vendor_Addresses).
+CREATE VIEW V_EVENTFOLLOWUP_ACTIONDATE AS
+SELECT v.VENDORID, v.TRADENAME, ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2, ad.PHYSICALCITY, ad.PHYSICALZIPCODE,
+       r.DESCRIPTION AS EVENTFOLLOWUP, p.TYPE, p.ACTIONDATE, ad.PHYSICALSTATECD
+FROM (SELECT VENDORID, TYPE, ACTIONDATE FROM EVENT UNION ALL SELECT VENDORID, TYPE, ACTIONDATE FROM FOLLOWUPACTIVITY) p
+JOIN VENDOR v ON v.VENDORID = p.VENDORID
+LEFT JOIN v_Vendor_Addresses ad ON ad.VendorID = v.VENDORID
+LEFT JOIN REFERENCEDICTIONARY r ON r.CATEGORY = 'EVENTTYPE' AND r.EXTERNALID = CAST(p.TYPE AS varchar(10))
+WHERE p.ACTIONDATE IS NOT NULL;
+
+-- V_ROUTINE_MONITORING_SCHEDULE: Mapping/RoutineMonitoringReportListItemMapping.vb (059 GetRoutineMonitoringReportListItems,
+-- which keeps status 3 and 7 and draws the percentage): each vendor with its physical address (v_Vendor_Addresses), its
+-- staff member (VENDOR.USERID), its status and its primary local agency (VENDORLAASSOCIATION).
+CREATE VIEW V_ROUTINE_MONITORING_SCHEDULE AS
+SELECT v.VENDORID AS VendorId, v.TRADENAME AS VendorName, ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2, ad.PHYSICALCITY,
+       ad.PHYSICALZIPCODE, v.USERID AS Staff, la.PRIMARYAGENCY AS IsPrimaryAgency, ag.NAME AS AgencyName, v.CURRENTSTATUS
+FROM VENDOR v
+LEFT JOIN v_Vendor_Addresses ad ON ad.VendorID = v.VENDORID
+LEFT JOIN VENDORLAASSOCIATION la ON la.VENDORID = v.VENDORID AND la.PRIMARYAGENCY = 'Y'
+LEFT JOIN AGENCY ag ON ag.AGENCYID = la.AGENCYID;
 
 -- V_VENDOR (059 VendorManager GetVendorParticipantRatios; VendorList > Reports > Vendor Participant Ratio): each vendor
 -- with its physical address and county (v_Vendor_Addresses).

@@ -360,4 +360,22 @@ Public Class VendorEventsAndReportsJobTests
         Next
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Authorized Vendors, Action Date Due, Corporate Store Listing and Routine Monitoring
+    ''' Schedule read their rows from views of the vendors (V_AUTHORIZED_VENDORS, V_EVENTFOLLOWUP_ACTIONDATE, V_CORPORATE_STORES,
+    ''' V_ROUTINE_MONITORING_SCHEDULE): the shipped vendors, and an event with its action date.</summary>
+    <Fact>
+    Public Sub TheVendorViewReportsReadTheShippedVendorsAndTheirActionDates()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, TYPE, STARTDATE, ACTIONDATE) VALUES (9301, '102', 51, '2026-12-18', '2026-12-28')")
+        Dim authorized As New AuthorizedVendorListItems, actions As New FAEventActionDateListItems, stores As New CorporateStores, routine As New RoutineMonitoringReportListItems
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetAuthorizedVendors(), authorized)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetFAEventActionDates(), actions)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetCorporateStores("1", "0"), stores)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetRoutineMonitoringReportListItems(100), routine)
+
+        Assert.Equal("Corner Grocery 20 Main Street", String.Join(" ", authorized.Cast(Of AuthorizedVendorListItem)().Where(Function(v) v.VendorId = "101").Select(Function(v) v.VendorName & " " & v.PhysicalAddress1)))
+        Assert.Equal("Main Street Market Telephone Call", String.Join(" ", actions.Cast(Of FAEventActionDateListItem)().Where(Function(a) a.ActionDate = #12/28/2026#).Select(Function(a) a.VendorName & " " & a.EventFollowup)))
+        Assert.Equal("101 102", String.Join(" ", stores.Cast(Of CorporateStore)().Select(Function(c) c.VendorId).OrderBy(Function(id) id)))
+        Assert.Contains(routine.Cast(Of RoutineMonitoringReportListItem)(), Function(v) v.VendorId = "103" AndAlso v.PhysicalAddress1 = "3 State Street")
+    End Sub
+
 End Class
