@@ -10413,18 +10413,19 @@ CREATE TABLE V_TIP_REPORT (
     PHYSICALSTATECD varchar(2) NULL
 );
 
--- V_TRAINING_HISTORY (a view in the product; a table here): Mapping/TrainingHistoryReportListItemMapping.vb
-CREATE TABLE V_TRAINING_HISTORY (
-    VENDORID varchar(6) NULL,
-    VendorName varchar(50) NULL,
-    PHYSICALADDRESS1 varchar(50) NULL,
-    PHYSICALADDRESS2 varchar(50) NULL,
-    PHYSICALCITY varchar(30) NULL,
-    PHYSICALZIPCODE varchar(9) NULL,
-    FiscalYear varchar(4) NULL,
-    DateAttended datetime NULL,
-    Description varchar(70) NULL
-);
+-- V_TRAINING_HISTORY: Mapping/TrainingHistoryReportListItemMapping.vb (VendorList > Reports > Vendor Training History);
+-- each training a vendor attended (TRAININGATTENDED, as Training Attended saves it), with the vendor's trade name and
+-- physical address and the training type's description.
+CREATE VIEW V_TRAINING_HISTORY AS
+SELECT t.VENDORID AS VENDORID, v.TRADENAME AS VendorName, a.Address1 AS PHYSICALADDRESS1, a.Address2 AS PHYSICALADDRESS2,
+       a.City AS PHYSICALCITY, a.ZIPCode AS PHYSICALZIPCODE, t.FISCALYEAR AS FiscalYear, t.DATEATTENDED AS DateAttended,
+       d.DESCRIPTION AS Description
+FROM TRAININGATTENDED t
+JOIN VENDOR v ON v.VENDORID = t.VENDORID
+LEFT JOIN AddressCrossRef x ON x.TableName = 'VENDOR' AND x.TableKey = t.VENDORID AND x.AddressType = 'Phys'
+LEFT JOIN Address a ON a.AddressID = x.AddressID
+LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'TRAININGTYPE' AND d.EXTERNALID = t.TRAININGTYPE
+WHERE t.ATTENDED = 'Y';
 
 -- V_TRAINING_ROSTER (a view in the product; a table here): Mapping/AnnualTrainingRosterItemMapping.vb
 CREATE TABLE V_TRAINING_ROSTER (
@@ -10764,17 +10765,16 @@ LEFT JOIN AddressCrossRef ax ON ax.TableName = 'ContactXR' AND ax.TableKey = CAS
 LEFT JOIN Address a ON a.AddressID = ax.AddressID
 WHERE x.TableName = 'VENDOR' AND x.ContactType = 'Owner';
 
--- V_VENDOR_PENDING_PRICELISTITEMS (a view in the product; a table here): Mapping/VendorPendingPriceListItemsMapping.vb
-CREATE TABLE V_VENDOR_PENDING_PRICELISTITEMS (
-    VendorId varchar(6) NULL,
-    TradeName varchar(50) NULL,
-    PhysicalAddress1 varchar(50) NULL,
-    PhysicalAddress2 varchar(50) NULL,
-    PhysicalCity varchar(30) NULL,
-    PhysicalZipCode varchar(9) NULL,
-    TelePhone varchar(10) NULL,
-    PricelistDate datetime NULL
-);
+-- V_VENDOR_PENDING_PRICELISTITEMS: Mapping/VendorPendingPriceListItemsMapping.vb (VendorList > Reports > Vendors with
+-- Pending Price Lists); each price list of a vendor (VENDORPRICELIST, as the folder's Food Pricing saves it) with the
+-- vendor's trade name, telephone and physical address.
+CREATE VIEW V_VENDOR_PENDING_PRICELISTITEMS AS
+SELECT p.VENDORID AS VendorId, v.TRADENAME AS TradeName, a.Address1 AS PhysicalAddress1, a.Address2 AS PhysicalAddress2,
+       a.City AS PhysicalCity, a.ZIPCode AS PhysicalZipCode, v.TELEPHONE AS TelePhone, p.PRICELISTDATE AS PricelistDate
+FROM VENDORPRICELIST p
+JOIN VENDOR v ON v.VENDORID = p.VENDORID
+LEFT JOIN AddressCrossRef x ON x.TableName = 'VENDOR' AND x.TableKey = p.VENDORID AND x.AddressType = 'Phys'
+LEFT JOIN Address a ON a.AddressID = x.AddressID;
 
 -- V_VENDOR_RANKING_BY_CHECKS_REDEEMED (a view in the product; a table here): Mapping/VendorRankingListItemMapping.vb
 CREATE TABLE V_VENDOR_RANKING_BY_CHECKS_REDEEMED (

@@ -293,8 +293,8 @@ Partial Public Class VendorManager
         Dim items As New VendorPendingPriceListItems
         Dim filters As New Filters()
         Try
-            filters.Add(New Filter("PriceListDate", OperatorType.LessThan, fromDate))
-            filters.Add(New Filter("PriceListDate", OperatorType.GreaterThanOrEqualTo, toDate))
+            filters.Add(New Filter("PriceListDate", OperatorType.LessThan, toDate.AddDays(1)))
+            filters.Add(New Filter("PriceListDate", OperatorType.GreaterThanOrEqualTo, fromDate))
             DBHelper.Search(VendorPendingPriceListItemsMapping.GetMappings, items, filters)
             Return items
         Catch ex As Exception

@@ -360,4 +360,18 @@ Public Class VendorEventsAndReportsJobTests
         Next
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Vendor Training History and Vendors with Pending Price Lists: a training a vendor
+    ''' attended and a price list, each dated in the From and To dates (To included), are read with the vendor's name.</summary>
+    <Fact>
+    Public Sub ATrainingAttendedAndAPriceListInTheDatesAreReported()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO TRAININGATTENDED (TRAININGID, VENDORID, TRAININGTYPE, DATEATTENDED, ATTENDED, FISCALYEAR) VALUES (96001, '103', '1', '2026-07-14', 'Y', '2026')")
+        central.ExecuteNonQuery("INSERT INTO VENDORPRICELIST (VENDORID, PRICELISTDATE) VALUES ('103', '2026-07-14')")
+        Dim reports = WIC.Windows.Vendor.frmVendorReports.ListedReports
+
+        Dim training = CType(CObj(reports.Single(Function(r) r.Name = "Vendor Training History").Define(#7/1/2026#, #7/14/2026#, {})).Data, TrainingHistoryReportListItems).Cast(Of TrainingHistoryReportListItem)().Single()
+        Dim priceList = CType(CObj(reports.Single(Function(r) r.Name = "Vendors with Pending Price Lists").Define(#7/1/2026#, #7/14/2026#, {})).Data, VendorPendingPriceListItems).Cast(Of VendorPendingPriceListItem)().Single()
+        Assert.Equal("Capital Pharmacy Annual Training, 103 Capital Pharmacy", training.VendorName & " " & training.Description & ", " & priceList.VendorId & " " & priceList.TradeName)
+    End Sub
+
 End Class
