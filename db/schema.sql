@@ -10543,22 +10543,21 @@ CREATE VIEW V_VENDORPROFILE_REDEMPTION_HISTORY AS
 SELECT VENDORID, MONTHOFREDEMPTION, CREATEDTTM, AMOUNTOFFIREDEEMED AS TOTALAMTREEDEMED
 FROM REDEMPTIONHISTORY;
 
--- V_VENDORS_BY_COUNTY (a view in the product; a table here): Mapping/VendorByCountyListItemMapping.vb
-CREATE TABLE V_VENDORS_BY_COUNTY (
-    VendorId varchar(6) NULL,
-    VendorName varchar(50) NULL,
-    PhysicalAddress1 varchar(50) NULL,
-    PhysicalAddress2 varchar(50) NULL,
-    PhysicalCity varchar(30) NULL,
-    PhysicalZipCode varchar(9) NULL,
-    MunicipalityId varchar(4) NULL,
-    MunicipalityName varchar(30) NULL,
-    PeerGroup varchar(50) NULL,
-    CountyCd varchar(3) NULL,
-    CountyName varchar(30) NULL,
-    AmountOfFIRedeemed decimal(18,2) NULL,
-    MonthOfRedemption varchar(6) NULL
-);
+-- V_VENDORS_BY_COUNTY: Mapping/VendorByCountyListItemMapping.vb (VendorList > Reports > Vendor By County); each month's
+-- redemptions of a vendor (REDEMPTIONHISTORY) with its trade name, peer group and physical address, its municipality
+-- and county.
+CREATE VIEW V_VENDORS_BY_COUNTY AS
+SELECT r.VENDORID AS VendorId, v.TRADENAME AS VendorName, a.Address1 AS PhysicalAddress1, a.Address2 AS PhysicalAddress2,
+       a.City AS PhysicalCity, a.ZIPCode AS PhysicalZipCode, a.LegalMunicipalityID AS MunicipalityId, m.NAME AS MunicipalityName,
+       pg.DESCRIPTION AS PeerGroup, a.CountyCd AS CountyCd, c.NAME AS CountyName, r.AMOUNTOFFIREDEEMED AS AmountOfFIRedeemed,
+       r.MONTHOFREDEMPTION AS MonthOfRedemption
+FROM REDEMPTIONHISTORY r
+JOIN VENDOR v ON v.VENDORID = r.VENDORID
+LEFT JOIN PEERGROUP pg ON pg.PEERGROUP = v.PEERGROUP
+LEFT JOIN AddressCrossRef x ON x.TableName = 'VENDOR' AND x.TableKey = r.VENDORID AND x.AddressType = 'Phys'
+LEFT JOIN Address a ON a.AddressID = x.AddressID
+LEFT JOIN LEGALMUNICIPALITY m ON m.LEGALMUNICIPALITYID = a.LegalMunicipalityID
+LEFT JOIN COUNTY c ON c.COUNTYCD = a.CountyCd;
 
 -- V_VENDOR_BILLING_STMT_REPORTITEMS: Mapping/VendorBillingStmtListItemMapping.vb (059 VendorManager
 -- GetVendorBillingStatementData: 040 batch details' Print Statement). Each voucher of a batch (VOUCHERRECONCILIATION),
@@ -10776,22 +10775,20 @@ JOIN VENDOR v ON v.VENDORID = p.VENDORID
 LEFT JOIN AddressCrossRef x ON x.TableName = 'VENDOR' AND x.TableKey = p.VENDORID AND x.AddressType = 'Phys'
 LEFT JOIN Address a ON a.AddressID = x.AddressID;
 
--- V_VENDOR_RANKING_BY_CHECKS_REDEEMED (a view in the product; a table here): Mapping/VendorRankingListItemMapping.vb
-CREATE TABLE V_VENDOR_RANKING_BY_CHECKS_REDEEMED (
-    PEERGROUP int NULL,
-    DESCRIPTION varchar(50) NULL,
-    TRADENAME varchar(50) NULL,
-    VENDORID varchar(6) NULL,
-    PHYSICALADDRESS1 varchar(50) NULL,
-    PHYSICALADDRESS2 varchar(50) NULL,
-    PHYSICALCITY varchar(30) NULL,
-    PHYSICALSTATECD varchar(2) NULL,
-    PHYSICALZIPCODE varchar(9) NULL,
-    AGENCYID varchar(3) NULL,
-    MONTHOFREDEMPTION varchar(6) NULL,
-    NUMFIREDEEMED int NULL,
-    AMOUNTOFFIREDEEMED decimal(18,2) NULL
-);
+-- V_VENDOR_RANKING_BY_CHECKS_REDEEMED: Mapping/VendorRankingListItemMapping.vb (VendorList > Reports > Vendor Ranking by
+-- Number / Value of Checks Redeemed); each month's redemptions of a vendor (REDEMPTIONHISTORY) with its peer group, trade
+-- name, physical address and primary local agency.
+CREATE VIEW V_VENDOR_RANKING_BY_CHECKS_REDEEMED AS
+SELECT v.PEERGROUP AS PEERGROUP, pg.DESCRIPTION AS DESCRIPTION, v.TRADENAME AS TRADENAME, r.VENDORID AS VENDORID,
+       a.Address1 AS PHYSICALADDRESS1, a.Address2 AS PHYSICALADDRESS2, a.City AS PHYSICALCITY, a.StateCd AS PHYSICALSTATECD,
+       a.ZIPCode AS PHYSICALZIPCODE,
+       (SELECT MIN(la.AGENCYID) FROM VENDORLAASSOCIATION la WHERE la.VENDORID = r.VENDORID AND la.PRIMARYAGENCY = 'Y') AS AGENCYID,
+       r.MONTHOFREDEMPTION AS MONTHOFREDEMPTION, r.NUMFIREDEEMED AS NUMFIREDEEMED, r.AMOUNTOFFIREDEEMED AS AMOUNTOFFIREDEEMED
+FROM REDEMPTIONHISTORY r
+JOIN VENDOR v ON v.VENDORID = r.VENDORID
+LEFT JOIN PEERGROUP pg ON pg.PEERGROUP = v.PEERGROUP
+LEFT JOIN AddressCrossRef x ON x.TableName = 'VENDOR' AND x.TableKey = r.VENDORID AND x.AddressType = 'Phys'
+LEFT JOIN Address a ON a.AddressID = x.AddressID;
 
 -- V_VENDOR_TRAINING_LISTITEMS (059 Mapping/VendorTrainingListItemMapping.vb; the vendors a training is scheduled
 -- for, uspVendorSearch): each vendor with its physical address (Phys), store type, peer group, status code, county

@@ -374,4 +374,17 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("Capital Pharmacy Annual Training, 103 Capital Pharmacy", training.VendorName & " " & training.Description & ", " & priceList.VendorId & " " & priceList.TradeName)
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Vendor By County and Vendor Ranking by Number of Checks Redeemed: the shipped
+    ''' redemptions (REDEMPTIONHISTORY) are read by county for the fiscal year the To date is in (October 2026 on: 2027)
+    ''' and by vendor for the month of the From date.</summary>
+    <Fact>
+    Public Sub TheRedemptionsAreReportedByCountyAndRankedByVendor()
+        Dim reports = WIC.Windows.Vendor.frmVendorReports.ListedReports
+
+        Dim counties = CType(CObj(reports.Single(Function(r) r.Name = "Vendor By County").Define(#12/1/2026#, #12/18/2026#, {})).Data, VendorByCountyListItems).Cast(Of VendorByCountyListItem)()
+        Dim ranking = CType(CObj(reports.Single(Function(r) r.Name = "Vendor Ranking by Number of Checks Redeemed").Define(#12/1/2026#, #12/18/2026#, {})).Data, VendorRankingListItems).Cast(Of VendorRankingListItem)()
+        Assert.Equal("202610 202612 Capital County", counties.Min(Function(c) c.MonthOfRedemption) & " " & counties.Max(Function(c) c.MonthOfRedemption) & " " & counties.First().CountyName)
+        Assert.Equal("Corner Grocery 40", ranking.Where(Function(v) v.VendorId = "101").Select(Function(v) v.VendorName & " " & v.RedeemedChecks).Single())
+    End Sub
+
 End Class
