@@ -378,4 +378,31 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Contains(routine.Cast(Of RoutineMonitoringReportListItem)(), Function(v) v.VendorId = "103" AndAlso v.PhysicalAddress1 = "3 State Street")
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Vendor Training History and Vendors with Pending Price Lists: a training a vendor
+    ''' attended and a price list, each dated in the From and To dates (To included), are read with the vendor's name.</summary>
+    <Fact>
+    Public Sub ATrainingAttendedAndAPriceListInTheDatesAreReported()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO TRAININGATTENDED (TRAININGID, VENDORID, TRAININGTYPE, DATEATTENDED, ATTENDED, FISCALYEAR) VALUES (96001, '103', '1', '2026-07-14', 'Y', '2026')")
+        central.ExecuteNonQuery("INSERT INTO VENDORPRICELIST (VENDORID, PRICELISTDATE) VALUES ('103', '2026-07-14')")
+        Dim reports = WIC.Windows.Vendor.frmVendorReports.ListedReports
+
+        Dim training = CType(CObj(reports.Single(Function(r) r.Name = "Vendor Training History").Define(#7/1/2026#, #7/14/2026#, {})).Data, TrainingHistoryReportListItems).Cast(Of TrainingHistoryReportListItem)().Single()
+        Dim priceList = CType(CObj(reports.Single(Function(r) r.Name = "Vendors with Pending Price Lists").Define(#7/1/2026#, #7/14/2026#, {})).Data, VendorPendingPriceListItems).Cast(Of VendorPendingPriceListItem)().Single()
+        Assert.Equal("Capital Pharmacy Annual Training, 103 Capital Pharmacy", training.VendorName & " " & training.Description & ", " & priceList.VendorId & " " & priceList.TradeName)
+    End Sub
+
+    ''' <summary>VendorList > Vendor Reports > Vendor By County and Vendor Ranking by Number of Checks Redeemed: the shipped
+    ''' redemptions (REDEMPTIONHISTORY) are read by county for the fiscal year the To date is in (October 2026 on: 2027)
+    ''' and by vendor for the month of the From date.</summary>
+    <Fact>
+    Public Sub TheRedemptionsAreReportedByCountyAndRankedByVendor()
+        Dim reports = WIC.Windows.Vendor.frmVendorReports.ListedReports
+
+        Dim counties = CType(CObj(reports.Single(Function(r) r.Name = "Vendor By County").Define(#12/1/2026#, #12/18/2026#, {})).Data, VendorByCountyListItems).Cast(Of VendorByCountyListItem)()
+        Dim ranking = CType(CObj(reports.Single(Function(r) r.Name = "Vendor Ranking by Number of Checks Redeemed").Define(#12/1/2026#, #12/18/2026#, {})).Data, VendorRankingListItems).Cast(Of VendorRankingListItem)()
+        Assert.Equal("202610 202612 Capital County", counties.Min(Function(c) c.MonthOfRedemption) & " " & counties.Max(Function(c) c.MonthOfRedemption) & " " & counties.First().CountyName)
+        Assert.Equal("Corner Grocery 40", ranking.Where(Function(v) v.VendorId = "101").Select(Function(v) v.VendorName & " " & v.RedeemedChecks).Single())
+    End Sub
+
 End Class
