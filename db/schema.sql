@@ -10576,24 +10576,22 @@ LEFT JOIN VENDOR v ON v.VENDORID = b.VENDORID
 LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = b.VENDORID AND px.AddressType = 'Phys'
 LEFT JOIN Address pa ON pa.AddressID = px.AddressID;
 
--- V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (a view in the product; a table here): Mapping/CivilMoneyPenaltyListItemMapping.vb
-CREATE TABLE V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (
-    VENDORID varchar(6) NULL,
-    STAMPNUMBER varchar(7) NULL,
-    TRADENAME varchar(50) NULL,
-    PHYSICALADDRESS1 varchar(50) NULL,
-    PHYSICALADDRESS2 varchar(50) NULL,
-    PHYSICALCITY varchar(30) NULL,
-    PHYSICALSTATECD varchar(2) NULL,
-    PHYSICALZIPCODE varchar(9) NULL,
-    PENALTYDATE datetime NULL,
-    STAFFMEMBER varchar(20) NULL,
-    DAYSDQ int NULL,
-    PENALTYASSESSED decimal(18,2) NULL,
-    PAIDAMOUNT decimal(18,2) NULL,
-    RECEIVEDDATE datetime NULL,
-    UNPAIDAMOUNT decimal(18,2) NULL
-);
+-- V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS: Mapping/CivilMoneyPenaltyListItemMapping.vb (VendorList's Civil Money Penalties
+-- report). Each penalty (VENDORCIVILMONEYPENALTY, saved under its follow-up activity by 064 frmCivilMoneyPenalty) with its
+-- vendor's stamp number, name and physical address, and the checks of the collections below it (VENDORCOLLECTION, under
+-- the penalty in FOLLOWUPRELATIONSHIP): their sum paid, the last received and the balance left.
+CREATE VIEW V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS AS
+SELECT c.VENDORID, v.STAMPNUMBER, v.TRADENAME, pa.Address1 AS PHYSICALADDRESS1, pa.Address2 AS PHYSICALADDRESS2,
+       pa.City AS PHYSICALCITY, pa.StateCd AS PHYSICALSTATECD, pa.ZIPCode AS PHYSICALZIPCODE, c.PENALTYDATE, c.STAFFMEMBER,
+       c.DAYSDQ, c.PENALTYASSESSED, CAST(k.PAIDAMOUNT AS decimal(18,2)) AS PAIDAMOUNT, k.RECEIVEDDATE,
+       CAST(c.PENALTYASSESSED - COALESCE(k.PAIDAMOUNT, 0) AS decimal(18,2)) AS UNPAIDAMOUNT
+FROM VENDORCIVILMONEYPENALTY c
+LEFT JOIN (SELECT r.PARENTFOLLOWUPACTIVITYID, SUM(n.CHECKAMOUNT) AS PAIDAMOUNT, MAX(n.CHECKRECEIVEDDATE) AS RECEIVEDDATE
+           FROM FOLLOWUPRELATIONSHIP r JOIN VENDORCOLLECTION n ON n.COLLECTIONID = r.CHILDFOLLOWUPACTIVITYID
+           GROUP BY r.PARENTFOLLOWUPACTIVITYID) k ON k.PARENTFOLLOWUPACTIVITYID = c.CIVILMONEYPENALTYID
+LEFT JOIN VENDOR v ON v.VENDORID = c.VENDORID
+LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = c.VENDORID AND px.AddressType = 'Phys'
+LEFT JOIN Address pa ON pa.AddressID = px.AddressID;
 
 -- V_VENDOR_COMPLAINT (059 Mapping/VendorComplaintReportListItemMapping.vb; VendorList's Vendor Complaints report): each
 -- complaint (COMPLAINT, saved under its event by 064 frmComplaint) with its type, its vendor, the vendor's WIC contact

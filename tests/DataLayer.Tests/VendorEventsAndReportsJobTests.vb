@@ -174,7 +174,7 @@ Public Class VendorEventsAndReportsJobTests
     ''' dialog made for it (frmCivilMoneyPenalties), which reads the penalties of its dates; the report is their definition.</summary>
     <Fact>
     Public Sub AReportWhoseDialogReadsItsRowsSendsThem()
-        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (VENDORID, TRADENAME, PENALTYDATE, PENALTYASSESSED) VALUES ('553', 'Dogwood Deli', '2026-11-02', 300)")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDORCIVILMONEYPENALTY (CIVILMONEYPENALTYID, VENDORID, PENALTYDATE, PENALTYASSESSED) VALUES (5530, '553', '2026-11-02', 300)")
         Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Civil Money Penalties")
 
         Using dialog = CType(report.Dialog(), WIC.Windows.Vendor.frmCivilMoneyPenalties)
@@ -184,6 +184,23 @@ Public Class VendorEventsAndReportsJobTests
             Dim definition = Assert.IsType(Of WIC.Windows.Vendor.CivilMoneyPenaltiesReportDefinition)(report.FromDialog(dialog, {}))
             Assert.Contains(CType(definition.Data, CivilMoneyPenaltyListItems).Cast(Of CivilMoneyPenaltyListItem)(), Function(item) item.VendorID = "553")
         End Using
+    End Sub
+
+    ''' <summary>VendorList > Vendor Reports > Civil Money Penalties: a penalty saved in the vendor's Event Log (VF2 Civil Money
+    ''' Penalty) is read with its vendor's name and address and the collection saved below it.</summary>
+    <Fact>
+    Public Sub ACivilMoneyPenaltySavedIsReportedWithItsCollection()
+        Dim request As String = String.Empty
+        Call New Translator().toXML(New CivilMoneyPenalty With {.VendorID = "101", .PenaltyDate = #11/20/2026#, .PenaltyAssessed = 300D, .DisqDays = 5, .StaffMember = "CLINIC1"}, request)
+        Dim activity As New FollowupActivity
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveCivilMoneyPenalty(#11/20/2026#, 0, False, request), CType(activity, DRALENIA.BPDS.BusinessObject))
+        Call New Translator().toXML(New VendorCollection With {.VendorID = "101", .CheckAmount = 120D, .DateReceived = #11/25/2026#}, request)
+        ServiceInstance.VendorServices().SaveVendorCollection(#11/25/2026#, activity.FollowUpActivityId, False, request)
+        Dim items As New CivilMoneyPenaltyListItems
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetCMPsReportData(#11/1/2026#, #11/30/2026#), CType(items, DRALENIA.BPDS.BusinessObjectCollection))
+
+        Dim row = items.Cast(Of CivilMoneyPenaltyListItem)().Single(Function(i) i.VendorID = "101" AndAlso i.PenaltyAssessed = 300D)
+        Assert.Equal("Corner Grocery 20 Main Street 120.00 180.00", String.Join(" ", row.TradeName, row.PhysicalAddress1, row.AmountRescinedCollected, row.UnPaidBalance))
     End Sub
 
     ''' <summary>VendorList > File > Reports > Vendor Listing - Numeric by Vendor ID (040 frmVendorReports): the shipped vendors
