@@ -10840,14 +10840,17 @@ CREATE TABLE V_VENDOR_WITHOUT_MONITORING_REPORTITEMS (
 );
 
 -- V_VIOLATION_SUMMARY: Mapping/ViolationSummaryListItemMapping.vb (the Violation Summary report); each violation of a
--- vendor with its type's description, its sanction points, the date it occurred and the date its points apply up to.
+-- vendor with its primary agency (VENDORLAASSOCIATION PRIMARYAGENCY 'Y'), its type's description, its sanction points,
+-- the date it occurred and the date its points apply up to.
 CREATE VIEW V_VIOLATION_SUMMARY AS
-SELECT vi.VENDORID AS VendorId, v.TRADENAME AS VendorName, NULL AS AgencyId, NULL AS AgencyName,
+SELECT vi.VENDORID AS VendorId, v.TRADENAME AS VendorName, la.AGENCYID AS AgencyId, a.NAME AS AgencyName,
        vi.SANCTIONPOINTS AS SanctionPoints, vt.DESCRIPTION AS ViolationDescription, vi.OCCURREDDATE AS OccurredDate,
        vi.APPLYUPTO AS ApplyUpTo
 FROM VIOLATION vi
 LEFT JOIN VENDOR v ON v.VENDORID = vi.VENDORID
-LEFT JOIN VIOLATIONTYPE vt ON vt.CATEGORY = vi.CATEGORY AND vt.VIOLATIONTYPEID = vi.VIOLATIONTYPEID;
+LEFT JOIN VIOLATIONTYPE vt ON vt.CATEGORY = vi.CATEGORY AND vt.VIOLATIONTYPEID = vi.VIOLATIONTYPEID
+LEFT JOIN VENDORLAASSOCIATION la ON la.VENDORID = vi.VENDORID AND la.PRIMARYAGENCY = 'Y'
+LEFT JOIN AGENCY a ON a.AGENCYID = la.AGENCYID;
 
 -- V_VOUCHER_BATCH_VIEW (059 Mapping/VoucherBatchViewItemMapping.vb; 040 frmVRLocateBatch): each voucher batch with its
 -- vendor's name and its status (STATUSCD O, C, P) as Locate Batch names it: Open, Closed, Posted.

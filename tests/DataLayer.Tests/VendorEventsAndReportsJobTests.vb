@@ -95,13 +95,14 @@ Public Class VendorEventsAndReportsJobTests
 
     ''' <summary>
     ''' Vendor reports (040 frmVendorReports): a monitoring visit with a violation is listed by Vendor Monitoring with its
-    ''' monitor, reason and violation, and its violation by Violation Summary.
+    ''' monitor, reason and violation, and its violation by Violation Summary with the vendor's primary agency.
     ''' </summary>
     <Fact>
     Public Sub AMonitoringVisitAndItsViolationAreReported()
         Dim central = mServices.NewCentralHelper()
         central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('548', 'Birch Foods', '3')")
         central.ExecuteNonQuery("INSERT INTO VIOLATIONTYPE (CATEGORY, VIOLATIONTYPEID, DESCRIPTION, SANCTIONPOINTS, ACTIVE, CLASSIFICATION) VALUES ('State', '98', 'Expired food on shelf', 4, 'Y', 'B')")
+        central.ExecuteNonQuery("INSERT INTO VENDORLAASSOCIATION (VENDORID, AGENCYID, PRIMARYAGENCY) VALUES ('548', '010', 'Y')")
         Dim visit As New MonitoringVisit With {.VendorId = "548", .MonitorResourceID = 1, .VisitDate = New Date(2026, 11, 3)}
         visit.ReasonsForVisit.Add(New MonitoringVisitReason With {.ReasonCode = "2"})
         visit.Violations.Add(New Violation With {.VendorId = "548", .Category = "State", .ViolationTypeCode = "98", .IdentifiedDate = visit.VisitDate, .SanctionPoints = 4})
@@ -114,7 +115,8 @@ Public Class VendorEventsAndReportsJobTests
         Dim row = monitoring.Cast(Of VendorMonitoringReportListItem)().Single(Function(i) i.VendorId = "548")
         Assert.Equal("Expired food on shelf", row.ViolationDescription)
         Assert.Equal("Complaint", row.VisitReason)
-        Assert.Equal("Birch Foods", summary.Cast(Of ViolationSummaryListItem)().Single(Function(i) i.VendorId = "548").VendorName)
+        Dim violation = summary.Cast(Of ViolationSummaryListItem)().Single(Function(i) i.VendorId = "548")
+        Assert.Equal("Birch Foods Central Agency", violation.VendorName & " " & violation.AgencyName)
     End Sub
 
     ''' <summary>VF2 Event Log > Add Event > Approved Checks Adjusted Payment (064 frmChecksApprovedAdjustedPayAmount): the
