@@ -95,13 +95,14 @@ Public Class VendorEventsAndReportsJobTests
 
     ''' <summary>
     ''' Vendor reports (040 frmVendorReports): a monitoring visit with a violation is listed by Vendor Monitoring with its
-    ''' monitor, reason and violation, and its violation by Violation Summary.
+    ''' monitor, reason and violation, and its violation by Violation Summary with the vendor's primary agency.
     ''' </summary>
     <Fact>
     Public Sub AMonitoringVisitAndItsViolationAreReported()
         Dim central = mServices.NewCentralHelper()
         central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('548', 'Birch Foods', '3')")
         central.ExecuteNonQuery("INSERT INTO VIOLATIONTYPE (CATEGORY, VIOLATIONTYPEID, DESCRIPTION, SANCTIONPOINTS, ACTIVE, CLASSIFICATION) VALUES ('State', '98', 'Expired food on shelf', 4, 'Y', 'B')")
+        central.ExecuteNonQuery("INSERT INTO VENDORLAASSOCIATION (VENDORID, AGENCYID, PRIMARYAGENCY) VALUES ('548', '010', 'Y')")
         Dim visit As New MonitoringVisit With {.VendorId = "548", .MonitorResourceID = 1, .VisitDate = New Date(2026, 11, 3)}
         visit.ReasonsForVisit.Add(New MonitoringVisitReason With {.ReasonCode = "2"})
         visit.Violations.Add(New Violation With {.VendorId = "548", .Category = "State", .ViolationTypeCode = "98", .IdentifiedDate = visit.VisitDate, .SanctionPoints = 4})
@@ -114,7 +115,8 @@ Public Class VendorEventsAndReportsJobTests
         Dim row = monitoring.Cast(Of VendorMonitoringReportListItem)().Single(Function(i) i.VendorId = "548")
         Assert.Equal("Expired food on shelf", row.ViolationDescription)
         Assert.Equal("Complaint", row.VisitReason)
-        Assert.Equal("Birch Foods", summary.Cast(Of ViolationSummaryListItem)().Single(Function(i) i.VendorId = "548").VendorName)
+        Dim violation = summary.Cast(Of ViolationSummaryListItem)().Single(Function(i) i.VendorId = "548")
+        Assert.Equal("Birch Foods Central Agency", violation.VendorName & " " & violation.AgencyName)
     End Sub
 
     ''' <summary>VF2 Event Log > Add Event > Approved Checks Adjusted Payment (064 frmChecksApprovedAdjustedPayAmount): the
@@ -174,7 +176,7 @@ Public Class VendorEventsAndReportsJobTests
     ''' dialog made for it (frmCivilMoneyPenalties), which reads the penalties of its dates; the report is their definition.</summary>
     <Fact>
     Public Sub AReportWhoseDialogReadsItsRowsSendsThem()
-        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS (VENDORID, TRADENAME, PENALTYDATE, PENALTYASSESSED) VALUES ('553', 'Dogwood Deli', '2026-11-02', 300)")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDORCIVILMONEYPENALTY (CIVILMONEYPENALTYID, VENDORID, PENALTYDATE, PENALTYASSESSED) VALUES (5530, '553', '2026-11-02', 300)")
         Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Civil Money Penalties")
 
         Using dialog = CType(report.Dialog(), WIC.Windows.Vendor.frmCivilMoneyPenalties)
@@ -184,6 +186,23 @@ Public Class VendorEventsAndReportsJobTests
             Dim definition = Assert.IsType(Of WIC.Windows.Vendor.CivilMoneyPenaltiesReportDefinition)(report.FromDialog(dialog, {}))
             Assert.Contains(CType(definition.Data, CivilMoneyPenaltyListItems).Cast(Of CivilMoneyPenaltyListItem)(), Function(item) item.VendorID = "553")
         End Using
+    End Sub
+
+    ''' <summary>VendorList > Vendor Reports > Civil Money Penalties: a penalty saved in the vendor's Event Log (VF2 Civil Money
+    ''' Penalty) is read with its vendor's name and address and the collection saved below it.</summary>
+    <Fact>
+    Public Sub ACivilMoneyPenaltySavedIsReportedWithItsCollection()
+        Dim request As String = String.Empty
+        Call New Translator().toXML(New CivilMoneyPenalty With {.VendorID = "101", .PenaltyDate = #11/20/2026#, .PenaltyAssessed = 300D, .DisqDays = 5, .StaffMember = "CLINIC1"}, request)
+        Dim activity As New FollowupActivity
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveCivilMoneyPenalty(#11/20/2026#, 0, False, request), CType(activity, DRALENIA.BPDS.BusinessObject))
+        Call New Translator().toXML(New VendorCollection With {.VendorID = "101", .CheckAmount = 120D, .DateReceived = #11/25/2026#}, request)
+        ServiceInstance.VendorServices().SaveVendorCollection(#11/25/2026#, activity.FollowUpActivityId, False, request)
+        Dim items As New CivilMoneyPenaltyListItems
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetCMPsReportData(#11/1/2026#, #11/30/2026#), CType(items, DRALENIA.BPDS.BusinessObjectCollection))
+
+        Dim row = items.Cast(Of CivilMoneyPenaltyListItem)().Single(Function(i) i.VendorID = "101" AndAlso i.PenaltyAssessed = 300D)
+        Assert.Equal("Corner Grocery 20 Main Street 120.00 180.00", String.Join(" ", row.TradeName, row.PhysicalAddress1, row.AmountRescinedCollected, row.UnPaidBalance))
     End Sub
 
     ''' <summary>VendorList > File > Reports > Vendor Listing - Numeric by Vendor ID (040 frmVendorReports): the shipped vendors
