@@ -10287,24 +10287,6 @@ CREATE TABLE V_REDEMPTION_HISTORY (
     AmountOfFIRedeemed decimal(18,2) NULL
 );
 
--- V_STATE_REGISTRATION_LISTING (a view in the product; a table here): Mapping/StateRegistrationListItemMapping.vb
-CREATE TABLE V_STATE_REGISTRATION_LISTING (
-    VendorId varchar(6) NULL,
-    VendorName varchar(50) NULL,
-    PhysicalAddress1 varchar(50) NULL,
-    PhysicalAddress2 varchar(50) NULL,
-    PhysicalCity varchar(30) NULL,
-    PhysicalZipCode varchar(9) NULL,
-    AgencyId varchar(3) NULL,
-    IsPrimaryAgency varchar(1) NULL,
-    CurrentStatus varchar(1) NULL,
-    PeerGroup varchar(50) NULL,
-    EnrollmentDate datetime NULL,
-    TerminationDate datetime NULL,
-    ReasonCode varchar(3) NULL,
-    ReasonDescription varchar(50) NULL
-);
-
 -- V_TERMINATED_VENDORS (059 Mapping/TerminatedVendorMapping.vb; VendorList's Terminated Vendors report): each vendor whose
 -- status is Terminated (4, dictionary STATUS) with its physical (Phys) address, the date of its latest change to that
 -- status (STATUSHISTORY, which the vendor's save writes on a status change) and its primary agency's name
@@ -10600,19 +10582,6 @@ CREATE TABLE V_VENDOR_MONITORING_SUBREPORTITEMS (
     ViolationTypeDescription varchar(135) NULL
 );
 
--- V_VENDOR_NO_REDEMPTIONS (a view in the product; a table here): Mapping/VendorNoRedemptionListItemMapping.vb
-CREATE TABLE V_VENDOR_NO_REDEMPTIONS (
-    VENDORID varchar(6) NULL,
-    TRADENAME varchar(50) NULL,
-    PHYSICALADDRESS1 varchar(50) NULL,
-    PHYSICALCITY varchar(30) NULL,
-    PHYSICALSTATECD varchar(2) NULL,
-    PHYSICALZIPCODE varchar(9) NULL,
-    CONTRACTSTARTDATE datetime NULL,
-    PAIDDATE datetime NULL,
-    CURRENTSTATUS varchar(1) NULL
-);
-
 -- V_VENDOR_OWNERS (059 Mapping/VendorOwnerListItemMapping.vb; VendorFolder's printed profile): each vendor's active
 -- owners (ContactCrossRef 'Owner') by the contact's name.
 CREATE VIEW V_VENDOR_OWNERS AS
@@ -10681,6 +10650,36 @@ FROM VENDOR v
 LEFT JOIN v_Vendor_Addresses ad ON ad.VendorID = v.VENDORID
 LEFT JOIN VENDORLAASSOCIATION la ON la.VENDORID = v.VENDORID AND la.PRIMARYAGENCY = 'Y'
 LEFT JOIN AGENCY ag ON ag.AGENCYID = la.AGENCYID;
+
+-- V_STATE_REGISTRATION_LISTING: Mapping/StateRegistrationListItemMapping.vb (059 VendorManager.17
+-- GetStateRegistrationListItems, the rows enrolled before the month's first day; 040 Vendor Reports > Monthly State
+-- Registration Listing and Summary): each vendor with its physical address (v_Vendor_Addresses), each of its local
+-- agencies (VENDORLAASSOCIATION), its status and peer group, its authorization date as its enrollment date and its
+-- latest change to Terminated (STATUSHISTORY status 4). The schema keeps no vendor termination reason: ReasonCode and
+-- ReasonDescription stay NULL.
+CREATE VIEW V_STATE_REGISTRATION_LISTING AS
+SELECT v.VENDORID AS VendorId, v.TRADENAME AS VendorName, ad.PHYSICALADDRESS1 AS PhysicalAddress1,
+       ad.PHYSICALADDRESS2 AS PhysicalAddress2, ad.PHYSICALCITY AS PhysicalCity, ad.PHYSICALZIPCODE AS PhysicalZipCode,
+       la.AGENCYID AS AgencyId, la.PRIMARYAGENCY AS IsPrimaryAgency, v.CURRENTSTATUS AS CurrentStatus,
+       pg.DESCRIPTION AS PeerGroup, v.AUTHORIZATIONDATE AS EnrollmentDate,
+       (SELECT MAX(h.DATEOFCHANGE) FROM STATUSHISTORY h WHERE h.VENDORID = v.VENDORID AND h.STATUS = '4') AS TerminationDate,
+       NULL AS ReasonCode, NULL AS ReasonDescription
+FROM VENDOR v
+LEFT JOIN v_Vendor_Addresses ad ON ad.VendorID = v.VENDORID
+LEFT JOIN VENDORLAASSOCIATION la ON la.VENDORID = v.VENDORID
+LEFT JOIN PEERGROUP pg ON pg.PEERGROUP = v.PEERGROUP;
+
+-- V_VENDOR_NO_REDEMPTIONS: Mapping/VendorNoRedemptionListItemMapping.vb (059 VendorManager
+-- GetVendorsWithNoRedemptionsInLast90Days; 040 Vendor Reports > Vendors With No Redemptions In Last 90 Days): each
+-- authorized vendor (status 3) with its physical address (v_Vendor_Addresses), contract start date, status and the date
+-- of its latest paid food instrument (FOODINSTRUMENT PAIDDATE, NULL where none), where none was paid in the last 90 days.
+CREATE VIEW V_VENDOR_NO_REDEMPTIONS AS
+SELECT v.VENDORID, v.TRADENAME, ad.PHYSICALADDRESS1, ad.PHYSICALCITY, ad.PHYSICALSTATECD, ad.PHYSICALZIPCODE,
+       v.CONTRACTSTARTDATE, p.PAIDDATE, v.CURRENTSTATUS
+FROM VENDOR v
+LEFT JOIN v_Vendor_Addresses ad ON ad.VendorID = v.VENDORID
+LEFT JOIN (SELECT VENDORID, MAX(PAIDDATE) AS PAIDDATE FROM FOODINSTRUMENT GROUP BY VENDORID) p ON p.VENDORID = v.VENDORID
+WHERE v.CURRENTSTATUS = '3' AND (p.PAIDDATE IS NULL OR p.PAIDDATE < date('now', 'localtime', '-90 days'));
 
 -- V_VENDOR (059 VendorManager GetVendorParticipantRatios; VendorList > Reports > Vendor Participant Ratio): each vendor
 -- with its physical address and county (v_Vendor_Addresses).

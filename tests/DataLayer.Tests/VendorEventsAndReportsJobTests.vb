@@ -159,7 +159,7 @@ Public Class VendorEventsAndReportsJobTests
     ''' the four; one over a date range reads its rows through its data call into its definition.</summary>
     <Fact>
     Public Sub TheVendorReportsListOffersTheOtherVendorReports()
-        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO V_VENDOR_NO_REDEMPTIONS (VENDORID, TRADENAME, PHYSICALCITY, CONTRACTSTARTDATE, CURRENTSTATUS) VALUES ('551', 'Birch Market', 'Springfield', '2026-01-01', '3')")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CONTRACTSTARTDATE, CURRENTSTATUS) VALUES ('551', 'Birch Market', '2026-01-01', '3')")
         Using form As New WIC.Windows.Vendor.frmVendorReports(Nothing)
             form.Show()
             Dim rows = CType(form.Controls.Find("lstReportSelection", True).Single(), System.Windows.Forms.ListView).Items.Cast(Of System.Windows.Forms.ListViewItem)()
@@ -403,6 +403,23 @@ Public Class VendorEventsAndReportsJobTests
         Dim ranking = CType(CObj(reports.Single(Function(r) r.Name = "Vendor Ranking by Number of Checks Redeemed").Define(#12/1/2026#, #12/18/2026#, {})).Data, VendorRankingListItems).Cast(Of VendorRankingListItem)()
         Assert.Equal("202610 202612 Capital County", counties.Min(Function(c) c.MonthOfRedemption) & " " & counties.Max(Function(c) c.MonthOfRedemption) & " " & counties.First().CountyName)
         Assert.Equal("Corner Grocery 40", ranking.Where(Function(v) v.VendorId = "101").Select(Function(v) v.VendorName & " " & v.RedeemedChecks).Single())
+    End Sub
+
+    ''' <summary>VendorList > Vendor Reports > Vendors With No Redemptions In Last 90 Days and Monthly State Registration Listing
+    ''' read views of the vendors (V_VENDOR_NO_REDEMPTIONS, V_STATE_REGISTRATION_LISTING): a vendor whose last instrument was
+    ''' paid long ago, with its local agency, peer group, enrollment (authorization) date and latest termination.</summary>
+    <Fact>
+    Public Sub TheVendorsWithNoRecentRedemptionAndTheStateRegistrationsAreListed()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (96100, 70001, '96100001', '96', 12, '2024-06-03', '103', 2)")
+        central.ExecuteNonQuery("INSERT INTO VENDORLAASSOCIATION (VENDORID, AGENCYID, PRIMARYAGENCY) VALUES ('103', '010', 'Y')")
+        central.ExecuteNonQuery("INSERT INTO STATUSHISTORY (STATUSHISTORYID, VENDORID, STATUS, DATEOFCHANGE) VALUES (96101, '103', '4', '2025-03-01')")
+        Dim reports = WIC.Windows.Vendor.frmVendorReports.ListedReports
+
+        Dim idle = CType(CObj(reports.Single(Function(r) r.Name = "Vendors With No Redemptions In Last 90 Days").Define(#12/1/2026#, #12/18/2026#, {})).Data, VendorNoRedemptionListItems).Cast(Of VendorNoRedemptionListItem)().Single(Function(v) v.VendorId = "103")
+        Dim registered = CType(CObj(reports.Single(Function(r) r.Name = "Monthly State Registration Listing").Define(#12/1/2026#, #12/18/2026#, {})).Data, StateRegistrationListItems).Cast(Of StateRegistrationListItem)().Single(Function(v) v.VendorId = "103")
+        Assert.Equal("Capital Pharmacy 3 State Street 06/03/2024, 010 True Small stores 01/01/2024 03/01/2025", idle.TradeName & " " & idle.PhysicalAddress1 & " " & idle.PaidDate.ToString("MM/dd/yyyy") & ", " &
+                     registered.AgencyId & " " & registered.IsPrimaryAgency & " " & registered.PeerGroup & " " & registered.EnrollmentDate.ToString("MM/dd/yyyy") & " " & registered.TerminationDate.ToString("MM/dd/yyyy"))
     End Sub
 
 End Class
