@@ -173,7 +173,7 @@ Public Class RandomFISample
             'Loop for od dataset and get the records
             Dim drv As DataRowView
             Dim sInsertStmt As String
-            For Each drv In odt.DefaultView
+            For Each drv In oDsFoodInstrumentDetail.Tables(0).DefaultView
                 lRecCount += 1
                 sInsertStmt = "INSERT INTO " & DBQualifier & sTempTable & " ("
                 sInsertStmt += msTEMP_TABLE_SERIALNO & ", "
@@ -181,10 +181,10 @@ Public Class RandomFISample
                 sInsertStmt += msTEMP_TABLE_VENDORID & ", "
                 sInsertStmt += msTEMP_TABLE_PAIDAMT & ") "
                 sInsertStmt += "VALUES ("
-                sInsertStmt += WIC.Common.Utilities.SQLFormat(WIC.Common.Utilities.IsItNull(drv.Item(msTEMP_TABLE_SERIALNO)))
-                sInsertStmt += WIC.Common.Utilities.SQLFormat(WIC.Common.Utilities.IsItNull(drv.Item(msTEMP_TABLE_PAIDDATE)))
-                sInsertStmt += WIC.Common.Utilities.SQLFormat(WIC.Common.Utilities.IsItNull(drv.Item(msTEMP_TABLE_VENDORID)))
-                sInsertStmt += WIC.Common.Utilities.SQLFormat(WIC.Common.Utilities.IsItNull(drv.Item(msTEMP_TABLE_PAIDAMT)))
+                sInsertStmt += WIC.Common.Utilities.SQLFormat(WIC.Common.Utilities.IsItNull(drv.Item(msTEMP_TABLE_SERIALNO))) & ", "
+                sInsertStmt += WIC.Common.Utilities.SQLFormat(WIC.Common.Utilities.IsItNull(drv.Item(msTEMP_TABLE_PAIDDATE))) & ", "
+                sInsertStmt += WIC.Common.Utilities.SQLFormat(WIC.Common.Utilities.IsItNull(drv.Item(msTEMP_TABLE_VENDORID))) & ", "
+                sInsertStmt += WIC.Common.Utilities.SQLFormat(WIC.Common.Utilities.IsItNull(drv.Item(msTEMP_TABLE_PAIDAMT))) & ")"
                 DBHelper.ExecuteNonQuery(sInsertStmt)
             Next
             oDsFoodInstrumentDetail = Nothing

@@ -269,7 +269,7 @@ Public Class VendorEventsAndReportsJobTests
     <Fact>
     Public Sub AMonthReportIsReadForTheMonthOfItsFromDate()
         Dim data As Object = New WIC.Reporting.ReportData
-        Call New Translator().fromXML(ServiceInstance.VendorServices().GetVendorErrorAnalysisReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 12, 2026), data)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetVendorErrorAnalysisReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 8, 2026), data)
 
         Dim parameters = CType(data, WIC.Reporting.ReportData).GetReportParameters()
         Assert.Equal("202612 Missing signature", CStr(parameters.Single(Function(p) p.Name = "FISCALPERIOD").Value) & " " & CStr(parameters.Single(Function(p) p.Name = "REJECTIONDESC1").Value))
@@ -358,6 +358,19 @@ Public Class VendorEventsAndReportsJobTests
             Dim rows = CType(definition.Data, DataSet).Tables(0).Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("FoodInstrumentType")) = "95A")
             Assert.Equal("102 Main Street Market 10 23 20 1", String.Join(", ", rows.Select(Function(r) r("VendorId") & " " & r("VendorDesc") & " " & r("FINo") & " " & r("AVGPRICE") & " " & r("PeerGroupAvg") & " " & r("Rank"))))
         Next
+    End Sub
+
+    ''' <summary>VendorList > Vendor Reports > Random Food Instrument Type Sample: 059's report class lists the instruments paid in
+    ''' the month of the From date (VendorServices.RandomFITypeSampleReportData).</summary>
+    <Fact>
+    Public Sub TheRandomSampleListsTheInstrumentsPaidInTheMonth()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (96101, 70001, '96100001', '93', 12, '2026-08-03', '101', 2), (96102, 70001, '96100002', '93', 15, '2026-08-04', '104', 1), (96103, 70001, '96100003', '93', 9, '2026-07-31', '101', 2)")
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().RandomFITypeSampleReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 8, 2026), data)
+
+        Dim rows = CType(data, WIC.Reporting.ReportData).GetReportData().Tables("RandomFISample_ttx").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("SerialNo")).StartsWith("961"))
+        Assert.Equal("96100001 101 12, 96100002 104 15", String.Join(", ", rows.Select(Function(r) r("SerialNo") & " " & r("VendorID") & " " & CDec(r("PaidAmt")))))
     End Sub
 
 End Class
