@@ -482,8 +482,11 @@ Friend Module TSql
                     L(i) = New Tok(TK.Var, t.Text.ToLowerInvariant())
                 Case TK.Op
                     ' a decimal divided: SQL Server divides as decimals; SQLite, which keeps a whole decimal as an integer
-                    ' (4.00 as 4), would divide whole numbers (4 / 12 = 0)
-                    If t.Text = "/" AndAlso pv >= 0 AndAlso ((L(pv).IsName AndAlso ctx.IsDecimalColumn(L(pv).Name)) OrElse (L(pv).Kind = TK.Var AndAlso ctx.IsDecimalVar(L(pv).Text))) Then
+                    ' (4.00 as 4), would divide whole numbers (4 / 12 = 0); also a decimal column in parentheses, (t.c) / ...
+                    Dim pn As Integer = If(pv >= 0 AndAlso L(pv).Text = ")", PrevSig(L, pv), -1), po As Integer = If(pn >= 0, PrevSig(L, pn), -1)
+                    If po >= 0 AndAlso L(po).Text = "." Then po = If(PrevSig(L, po) >= 0, PrevSig(L, PrevSig(L, po)), -1)
+                    If t.Text = "/" AndAlso pv >= 0 AndAlso ((L(pv).IsName AndAlso ctx.IsDecimalColumn(L(pv).Name)) OrElse (L(pv).Kind = TK.Var AndAlso ctx.IsDecimalVar(L(pv).Text)) OrElse
+                        (po >= 0 AndAlso L(pn).IsName AndAlso ctx.IsDecimalColumn(L(pn).Name) AndAlso L(po).Text = "(" AndAlso (PrevSig(L, po) < 0 OrElse Not L(PrevSig(L, po)).IsName OrElse NotOperand.Contains(L(PrevSig(L, po)).Text.ToUpperInvariant())))) Then
                         L.Insert(i, New Tok(TK.Space, " * 1.0 "))
                         i += 1
                     End If

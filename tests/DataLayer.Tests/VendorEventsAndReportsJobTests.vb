@@ -373,4 +373,20 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("96100001 101 12, 96100002 104 15", String.Join(", ", rows.Select(Function(r) r("SerialNo") & " " & r("VendorID") & " " & CDec(r("PaidAmt")))))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Low Variance Vendor Summary: 059's report class gives a vendor's low variance type
+    ''' with its share of the vendor's instruments and dollars in the month (whole-dollar sums divided as decimals).</summary>
+    <Fact>
+    Public Sub TheLowVarianceSummaryGivesTheTypesShareOfTheVendorsDollars()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTTYPE (FOODINSTRUMENTTYPE, LOWVAR) VALUES ('97L', 'Y')")
+        For i As Integer = 1 To 12
+            central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (" & (97000 + i) & ", 70001, '970000" & i.ToString("00") & "', '" & If(i <= 10, "97L", "93") & "', " & If(i <= 10, "24", "15") & ", '2026-06-" & (i + 5).ToString("00") & "', '104', 1)")
+        Next
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetLowVarianceVendorSummaryReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 6, 2026), data)
+
+        Dim row = CType(data, WIC.Reporting.ReportData).GetReportData().Tables("LowVarVndrSum_ttx").Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("foodinstrumenttype")) = "97L")
+        Assert.Equal("104 10 12 83.33 240 270 88.89", String.Join(" ", row("RedeemedVenId"), row("QtyFI"), row("QTYALL"), row("QtyPercentage"), row("DollarFIType"), row("DollarAll"), row("DollarPercentage")))
+    End Sub
+
 End Class
