@@ -269,7 +269,7 @@ Public Class VendorEventsAndReportsJobTests
     <Fact>
     Public Sub AMonthReportIsReadForTheMonthOfItsFromDate()
         Dim data As Object = New WIC.Reporting.ReportData
-        Call New Translator().fromXML(ServiceInstance.VendorServices().GetVendorErrorAnalysisReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 8, 2026), data)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetVendorErrorAnalysisReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 12, 2026), data)
 
         Dim parameters = CType(data, WIC.Reporting.ReportData).GetReportParameters()
         Assert.Equal("202612 Missing signature", CStr(parameters.Single(Function(p) p.Name = "FISCALPERIOD").Value) & " " & CStr(parameters.Single(Function(p) p.Name = "REJECTIONDESC1").Value))
