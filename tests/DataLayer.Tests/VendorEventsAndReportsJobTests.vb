@@ -441,4 +441,33 @@ Public Class VendorEventsAndReportsJobTests
                      registered.AgencyId & " " & registered.IsPrimaryAgency & " " & registered.PeerGroup & " " & registered.EnrollmentDate.ToString("MM/dd/yyyy") & " " & registered.TerminationDate.ToString("MM/dd/yyyy"))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Random Food Instrument Type Sample: 059's report class lists the instruments paid in
+    ''' the month of the From date (VendorServices.RandomFITypeSampleReportData).</summary>
+    <Fact>
+    Public Sub TheRandomSampleListsTheInstrumentsPaidInTheMonth()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (96101, 70001, '96100001', '93', 12, '2026-08-03', '101', 2), (96102, 70001, '96100002', '93', 15, '2026-08-04', '104', 1), (96103, 70001, '96100003', '93', 9, '2026-07-31', '101', 2)")
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().RandomFITypeSampleReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 8, 2026), data)
+
+        Dim rows = CType(data, WIC.Reporting.ReportData).GetReportData().Tables("RandomFISample_ttx").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("SerialNo")).StartsWith("961"))
+        Assert.Equal("96100001 101 12, 96100002 104 15", String.Join(", ", rows.Select(Function(r) r("SerialNo") & " " & r("VendorID") & " " & CDec(r("PaidAmt")))))
+    End Sub
+
+    ''' <summary>VendorList > Vendor Reports > Low Variance Vendor Summary: 059's report class gives a vendor's low variance type
+    ''' with its share of the vendor's instruments and dollars in the month (whole-dollar sums divided as decimals).</summary>
+    <Fact>
+    Public Sub TheLowVarianceSummaryGivesTheTypesShareOfTheVendorsDollars()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTTYPE (FOODINSTRUMENTTYPE, LOWVAR) VALUES ('97L', 'Y')")
+        For i As Integer = 1 To 12
+            central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (" & (97000 + i) & ", 70001, '970000" & i.ToString("00") & "', '" & If(i <= 10, "97L", "93") & "', " & If(i <= 10, "24", "15") & ", '2026-06-" & (i + 5).ToString("00") & "', '104', 1)")
+        Next
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetLowVarianceVendorSummaryReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 6, 2026), data)
+
+        Dim row = CType(data, WIC.Reporting.ReportData).GetReportData().Tables("LowVarVndrSum_ttx").Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("foodinstrumenttype")) = "97L")
+        Assert.Equal("104 10 12 83.33 240 270 88.89", String.Join(" ", row("RedeemedVenId"), row("QtyFI"), row("QTYALL"), row("QtyPercentage"), row("DollarFIType"), row("DollarAll"), row("DollarPercentage")))
+    End Sub
+
 End Class
