@@ -1414,6 +1414,10 @@ INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, 
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (6, 'ContactXR', '2', 2, 'Phys', 'Y');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (7, 'ContactXR', '3', 3, 'Phys', 'Y');
 INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (8, 'ContactXR', '4', 4, 'Phys', 'Y');
+-- The enrolled vendors' change to their status on their authorization, as a vendor saved with a new status writes it (059
+-- VendorManager SaveVendor_App: STATUSHISTORY), which the Vendor Activity Summary joins (059 VendorActivitySummary).
+INSERT INTO STATUSHISTORY (STATUSHISTORYID, VENDORID, STATUS, DATEOFCHANGE, CREATEUSERID, CREATEDTTM) SELECT CAST(VENDORID AS int) - 100, VENDORID, CURRENTSTATUS, AUTHORIZATIONDATE, 'setup', '2024-01-01' FROM VENDOR WHERE CURRENTSTATUS = '3';
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('STATUSHISTORY', 3);
 -- A vendor's physical ZIP code as the rebate invoice reads it (049 SupplierRebateInvoiceData: VENDOR.PhysicalZipCode).
 UPDATE VENDOR SET PhysicalZipCode = (SELECT A.ZIPCode FROM AddressCrossRef X JOIN Address A ON A.AddressID = X.AddressID WHERE X.TableName = 'VENDOR' AND X.TableKey = VENDOR.VENDORID AND X.AddressType = 'Phys');
 INSERT INTO Contact (ContactID, FirstName, LastName, Telephone) VALUES (1, 'Carl', 'Corner', '5555550211');

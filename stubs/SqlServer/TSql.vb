@@ -482,8 +482,8 @@ Friend Module TSql
                     L(i) = New Tok(TK.Var, t.Text.ToLowerInvariant())
                 Case TK.Op
                     ' a decimal divided: SQL Server divides as decimals; SQLite, which keeps a whole decimal as an integer
-                    ' (4.00 as 4), would divide whole numbers (4 / 12 = 0)
-                    If t.Text = "/" AndAlso pv >= 0 AndAlso ((L(pv).IsName AndAlso ctx.IsDecimalColumn(L(pv).Name)) OrElse (L(pv).Kind = TK.Var AndAlso ctx.IsDecimalVar(L(pv).Text))) Then
+                    ' (4.00 as 4), would divide whole numbers (4 / 12 = 0); so too a name the statement gives a decimal's sum
+                    If t.Text = "/" AndAlso pv >= 0 AndAlso ((L(pv).IsName AndAlso (ctx.IsDecimalColumn(L(pv).Name) OrElse IsDecimalAlias(L, L(pv).Name, ctx))) OrElse (L(pv).Kind = TK.Var AndAlso ctx.IsDecimalVar(L(pv).Text))) Then
                         L.Insert(i, New Tok(TK.Space, " * 1.0 "))
                         i += 1
                     End If
@@ -1283,6 +1283,21 @@ Friend Module TSql
         If op < 1 OrElse L(op).Kind <> TK.Op OrElse Not {"=", "<>", "!="}.Contains(L(op).Text) OrElse L(PrevSig(L, op)).Kind <> TK.RParen Then Return False
         Dim f As Integer = OperandStart(L, PrevSig(L, op))
         Return {"CONVERT", "TSQL_CONVERT"}.Contains(L(f).Up) AndAlso L(NextSig(L, NextSig(L, f))).Text.ToUpperInvariant().Contains("CHAR")
+    End Function
+
+    ''' <summary>A name the statement gives (AS name) to an expression of a decimal column: SUM(... FI.PAIDAMT ...) AS AMT.</summary>
+    Private Function IsDecimalAlias(ByVal L As List(Of Tok), ByVal name As String, ByVal ctx As IRewriteContext) As Boolean
+        For j As Integer = 1 To L.Count - 1
+            Dim n As Integer = NextSig(L, j)
+            If Not L(j).Isw("AS") OrElse n >= L.Count OrElse Not L(n).IsName OrElse Not L(n).Name.Equals(name, StringComparison.OrdinalIgnoreCase) Then Continue For
+            Dim depth As Integer = 0
+            For k As Integer = j - 1 To 0 Step -1
+                depth += If(L(k).Kind = TK.RParen, 1, If(L(k).Kind = TK.LParen, -1, 0))
+                If depth < 0 OrElse (depth = 0 AndAlso (L(k).Kind = TK.Comma OrElse L(k).Isw("SELECT"))) Then Exit For
+                If L(k).IsName AndAlso ctx.IsDecimalColumn(L(k).Name) Then Return True
+            Next
+        Next
+        Return False
     End Function
 
     Private Function NormalizeDateLiteral(ByVal s As String) As String

@@ -360,4 +360,29 @@ Public Class VendorEventsAndReportsJobTests
         Next
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Vendor Activity Summary: an enrolled vendor's instruments paid in the month of the
+    ''' From date are summed under the vendor (059 VendorActivitySummary takes the vendor's latest status change).</summary>
+    <Fact>
+    Public Sub TheVendorActivitySummaryListsAnEnrolledVendorsPaidInstruments()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (93300, 70011, '93300001', '10002', 45.5, '2026-08-12', '102', 1)")
+
+        Dim definition = Assert.IsType(Of WIC.Windows.Vendor.VendorActivitySummaryReportDefinition)(WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendor Activity Summary").Define(#8/1/2026#, #8/31/2026#, {}))
+        Dim row As DataRow = CType(definition.Data, DataSet).Tables(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("VendorID")) = "102")
+        Assert.Equal("Main Street Market 45.5", CStr(row("TradeName")) & " " & CDec(row("CurMoDollarsPaid")))
+    End Sub
+
+    ''' <summary>VendorList > Vendor Reports > Vendor Average More Than Peer Group Average: the peer group's average paid in the
+    ''' month is its amount over its count in cents (127.00 over 3 is 42.33).</summary>
+    <Fact>
+    Public Sub ThePeerGroupsAveragePaidIsKeptInCents()
+        Dim central = mServices.NewCentralHelper()
+        For Each paid As Integer In {45, 44, 38}
+            central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (" & (93400 + paid) & ", 70011, '934000" & paid & "', '10002', " & paid & ", '2026-07-15', '102', 1)")
+        Next
+
+        Dim definition As Object = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendor Average More Than Peer Group Average").Define(#7/1/2026#, #7/31/2026#, {})
+        Dim group As DataRow = CType(definition.Data, DataSet).Tables(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("ROWTYPE")) = "2" AndAlso CStr(r("PEERGROUP")) = "1")
+        Assert.Equal(42.33D, CDec(group("GROUPAVGPB")))
+    End Sub
+
 End Class
