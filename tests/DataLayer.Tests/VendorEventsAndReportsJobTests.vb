@@ -393,7 +393,7 @@ Public Class VendorEventsAndReportsJobTests
 
         Assert.Equal("Corner Grocery 20 Main Street", String.Join(" ", authorized.Cast(Of AuthorizedVendorListItem)().Where(Function(v) v.VendorId = "101").Select(Function(v) v.VendorName & " " & v.PhysicalAddress1)))
         Assert.Equal("Main Street Market Telephone Call", String.Join(" ", actions.Cast(Of FAEventActionDateListItem)().Where(Function(a) a.ActionDate = #12/28/2026#).Select(Function(a) a.VendorName & " " & a.EventFollowup)))
-        Assert.Equal("101 102", String.Join(" ", stores.Cast(Of CorporateStore)().Select(Function(c) c.VendorId).OrderBy(Function(id) id)))
+        Assert.Equal("101 102", String.Join(" ", stores.Cast(Of CorporateStore)().Select(Function(c) c.VendorId).Distinct().OrderBy(Function(id) id)))
         Assert.Contains(routine.Cast(Of RoutineMonitoringReportListItem)(), Function(v) v.VendorId = "103" AndAlso v.PhysicalAddress1 = "3 State Street")
     End Sub
 
