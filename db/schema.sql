@@ -10087,18 +10087,21 @@ CREATE TABLE VQSRESPONSE (
 CREATE VIEW V_ACTIONDATES AS
 SELECT EVENTFOLLOWUPID, DAYS FROM ACTIONDATES;
 
--- V_AveActualPriceComparison (a view in the product; a table here): Mapping/AveActualPriceComparisonMapping.vb
-CREATE TABLE V_AveActualPriceComparison (
-    PeerGroup varchar(50) NULL,
-    FOODINSTRUMENTTYPE varchar(5) NULL,
-    ItemQUANTITY int NULL,
-    FoodItem varchar(60) NULL,
-    VendorID varchar(6) NULL,
-    TradeName varchar(50) NULL,
-    TotalRedeemed int NULL,
-    RedeemedOvrAverage int NULL,
-    AVGPrice int NULL
-);
+-- V_AveActualPriceComparison: Mapping/AveActualPriceComparisonMapping.vb (059 GetAveActualPriceComparisonListItems, the
+-- Average Actual Price Comparison report of 040 frmVendorReports). Per peer group (its description), food instrument type,
+-- item of the type (FOODINSTRUMENTTYPEITEM, its quantity) and vendor: the type's instruments paid at the vendor, their
+-- average paid in whole dollars, and how many were paid above the peer group's average price of the type
+-- (PEERGROUPFOODINSTTYPEPRICE).
+CREATE VIEW V_AveActualPriceComparison AS
+SELECT pg.DESCRIPTION AS PeerGroup, fi.FOODINSTRUMENTTYPE, CAST(t.QUANTITY AS int) AS ItemQUANTITY, d.DESCRIPTION AS FoodItem,
+       fi.VENDORID AS VendorID, v.TRADENAME AS TradeName, COUNT(*) AS TotalRedeemed,
+       SUM(CASE WHEN fi.PAIDAMT > p.AVGPRICE THEN 1 ELSE 0 END) AS RedeemedOvrAverage, CAST(AVG(fi.PAIDAMT) AS int) AS AVGPrice
+FROM FOODINSTRUMENT fi JOIN VENDOR v ON v.VENDORID = fi.VENDORID JOIN PEERGROUP pg ON pg.PEERGROUP = fi.PEERGROUP
+JOIN PEERGROUPFOODINSTTYPEPRICE p ON p.FOODINSTRUMENTTYPE = fi.FOODINSTRUMENTTYPE AND p.PEERGROUP = fi.PEERGROUP
+JOIN FOODINSTRUMENTTYPEITEM t ON t.FOODINSTRUMENTTYPE = fi.FOODINSTRUMENTTYPE
+JOIN FOODDISTRIBUTIONITEM d ON d.DISTRIBUTIONITEMID = t.DISTRIBUTIONITEMID
+WHERE fi.PAIDAMT > 0
+GROUP BY fi.PEERGROUP, pg.DESCRIPTION, fi.FOODINSTRUMENTTYPE, t.DISTRIBUTIONITEMID, t.QUANTITY, d.DESCRIPTION, fi.VENDORID, v.TRADENAME;
 
 -- V_AVGMAXPRICE: Mapping/FoodItemPriceMapping.vb (059 VendorManager SavePeerGroupFoodInstrumentPrice and
 -- RecalculateAllPeerPrices update PEERGROUPFOODINSTTYPEPRICE from it). Per peer group and food instrument type, the

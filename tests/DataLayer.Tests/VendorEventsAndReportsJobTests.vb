@@ -495,4 +495,18 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal(42.33D, CDec(group("GROUPAVGPB")))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Average Actual Price Comparison: a vendor's paid instruments of a type are counted
+    ''' under each item of the type with their average in whole dollars and how many were paid above the peer group's average price.</summary>
+    <Fact>
+    Public Sub TheAveragePriceComparisonCountsTheInstrumentsPaidAboveThePeerGroupsAverage()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTTYPEITEM (FOODINSTRUMENTTYPE, DISTRIBUTIONITEMID, QUANTITY) VALUES ('98', 201, 4)")
+        central.ExecuteNonQuery("INSERT INTO PEERGROUPFOODINSTTYPEPRICE (FOODINSTRUMENTTYPE, PEERGROUP, AVGPRICE, PRICE) VALUES ('98', 1, 20, 25)")
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (98001, 70001, '98000001', '98', 18, '2026-05-04', '101', 1), (98002, 70001, '98000002', '98', 24, '2026-05-05', '101', 1), (98003, 70001, '98000003', '98', 23, '2026-05-06', '101', 1)")
+
+        Dim definition As Object = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Average Actual Price Comparison").Define(#5/1/2026#, #5/31/2026#, {})
+        Dim row As DataRow = CType(definition.Data, DataSet).Tables(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("FOODINSTRUMENTTYPE")) = "98")
+        Assert.Equal("Large stores 4 Milk, 1 gallon 101 3 2 21", String.Join(" ", row("PeerGroup"), row("ItemQUANTITY"), row("FoodItem"), row("VendorID"), row("TotalRedeemed"), row("RedeemedOvrAverage"), row("AVGPrice")))
+    End Sub
+
 End Class
