@@ -215,6 +215,16 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("20 Main Street", CType(definition.Data, VendorListings).Cast(Of VendorListing)().Single(Function(vendor) vendor.VendorId = "101").PhysicalAddress1)
     End Sub
 
+    ''' <summary>VendorList > File > Reports > Vendor Listing - Numeric by Vendor ID / Alphabetic: a vendor with no reinstate or
+    ''' termination date prints them blank (the mapping reads the listing's read-only ...AsString texts).</summary>
+    <Fact>
+    Public Sub TheVendorListingPrintsNoDateBlank()
+        Dim definition = CType(WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendor Listing - Numeric by Vendor ID").Define(Date.MinValue, Date.MinValue, {}), WIC.Windows.Vendor.VendorListingReportDefinition)
+        definition.InitializeData()
+        Dim row As DataRow = CType(definition.Data, DataSet).Tables("VendorListing_ttx").Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("VendorID")) = "101")
+        Assert.Equal("[][]", "[" & CStr(row("ReinstateDate")) & "][" & CStr(row("TerminationDate")) & "]")
+    End Sub
+
     ''' <summary>VendorList > File > Reports > Vendors without Monitoring Visits (040 frmVendorReports): the report opens the
     ''' first commit's dialog made for it, and its data call is served, its rows read into its definition.</summary>
     <Fact>

@@ -83,7 +83,7 @@ Namespace WIC.Reporting
         ''' <summary>
         ''' Data that is not a DataSet is serialized into one, and its table (ClassName) and columns
         ''' (PropertyName) are renamed to the TTX table and field names; a field the data lacks
-        ''' gets an empty column. A DataSet, or data without a table mapping, is left as it is.
+        ''' gets an empty column, filled from the items' property of that name when they have one. A DataSet, or data without a table mapping, is left as it is.
         ''' </summary>
         Public Overridable Sub InitializeData() Implements IDataDrivenReportDefinition.InitializeData
             If mData Is Nothing OrElse TypeOf mData Is DataSet OrElse mTTXTableMapping Is Nothing Then Return
@@ -105,6 +105,14 @@ Namespace WIC.Reporting
                     If Not String.IsNullOrEmpty(map.PropertyName) Then column = table.Columns(map.PropertyName)
                     If column Is Nothing Then
                         If Not table.Columns.Contains(map.TTXFieldName) Then table.Columns.Add(map.TTXFieldName)
+                        ' XmlSerializer writes no read-only property (the listing's ...AsString texts): each item gives its value.
+                        Dim items As IList = TryCast(mData, IList)
+                        Dim prop As System.Reflection.PropertyInfo = If(items Is Nothing OrElse items.Count = 0 OrElse items.Count <> table.Rows.Count OrElse String.IsNullOrEmpty(map.PropertyName), Nothing, items(0).GetType().GetProperty(map.PropertyName))
+                        If Not prop Is Nothing Then
+                            For i As Integer = 0 To items.Count - 1
+                                table.Rows(i)(map.TTXFieldName) = prop.GetValue(items(i), Nothing)
+                            Next
+                        End If
                     Else
                         column.ColumnName = map.TTXFieldName
                     End If
