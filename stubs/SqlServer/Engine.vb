@@ -389,6 +389,8 @@ Friend Class Engine
         cmd.CommandTimeout = 10
         For Each name In toks.Where(Function(t) t.Kind = TK.Var AndAlso Not IsTableVar(t.Text)).Select(Function(t) t.Text.ToLowerInvariant()).Distinct()
             cmd.Parameters.Add(New SqliteParameter(name, ToSqlite(GetVar(sc, name).Value)))
+            ' given whole to a text column (TSql.Rewrite names it name__text): a text as written
+            If sql.Contains(name & "__text") Then cmd.Parameters.Add(New SqliteParameter(name & "__text", If(TypeOf GetVar(sc, name).Value Is String, GetVar(sc, name).Value, ToSqlite(GetVar(sc, name).Value))))
         Next
         Return cmd
     End Function

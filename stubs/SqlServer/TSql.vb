@@ -464,7 +464,7 @@ Friend Module TSql
                     Next
                     depth -= 1
                 Case TK.Str
-                    If Not IsDateMadeText(L, PrevSig(L, i)) Then L(i) = New Tok(TK.Str, NormalizeDateLiteral(t.Text))
+                    If Not IsDateMadeText(L, PrevSig(L, i)) AndAlso Not IsForTextColumn(L, i, ctx) Then L(i) = New Tok(TK.Str, NormalizeDateLiteral(t.Text))
                     ' SQL Server compares strings as if the shorter were padded with blanks (SERIALNO = '30000421 '
                     ' finds 30000421): a literal compared by = or <> loses its trailing blanks (an all-blank one stays).
                     Dim pe As Integer = PrevSig(L, i)
@@ -479,7 +479,8 @@ Friend Module TSql
                         i += 1
                         Continue While
                     End If
-                    L(i) = New Tok(TK.Var, t.Text.ToLowerInvariant())
+                    ' one given whole to a text column is bound as written (name__text, see Engine.MakeCommand)
+                    L(i) = New Tok(TK.Var, t.Text.ToLowerInvariant() & If(IsForTextColumn(L, i, ctx), "__text", ""))
                 Case TK.Op
                     ' a decimal divided: SQL Server divides as decimals; SQLite, which keeps a whole decimal as an integer
                     ' (4.00 as 4), would divide whole numbers (4 / 12 = 0); so too a name the statement gives a decimal's sum, and a decimal
@@ -1302,6 +1303,35 @@ Friend Module TSql
             Next
         Next
         Return False
+    End Function
+
+    ''' <summary>
+    ''' A literal or variable given whole to a text column (textcol = '12/01/2026', SET textcol = @v, INSERT INTO t (..., textcol)
+    ''' VALUES (..., 'x')): SQL Server stores and compares it as written, so a date-like text there keeps its form.
+    ''' </summary>
+    Private Function IsForTextColumn(ByVal L As List(Of Tok), ByVal i As Integer, ByVal ctx As IRewriteContext) As Boolean
+        Dim p As Integer = PrevSig(L, i), n As Integer = NextSig(L, i), col As Integer = -1
+        If p < 1 OrElse (n < L.Count AndAlso L(n).Kind = TK.Op) Then Return False
+        If L(p).Kind = TK.Op AndAlso {"=", "<>", "!="}.Contains(L(p).Text) Then col = PrevSig(L, p)
+        If (L(p).Kind = TK.Comma OrElse L(p).Kind = TK.LParen) AndAlso n < L.Count AndAlso (L(n).Kind = TK.Comma OrElse L(n).Kind = TK.RParen) Then
+            ' the item's place in a VALUES list, and the column at that place in the column list before it
+            Dim open As Integer = i, depth As Integer = 0, place As Integer = 0
+            Do
+                open -= 1
+                If L(open).Kind = TK.RParen Then depth += 1
+                If L(open).Kind = TK.LParen Then depth -= 1
+                If depth = 0 AndAlso L(open).Kind = TK.Comma Then place += 1
+            Loop Until open = 0 OrElse depth < 0
+            Dim v As Integer = PrevSig(L, open), cl As Integer = If(v > 0, PrevSig(L, v), -1)
+            If depth < 0 AndAlso v > 0 AndAlso L(v).Isw("VALUES") AndAlso cl >= 0 AndAlso L(cl).Kind = TK.RParen Then
+                Dim k As Integer = MatchParenBack(L, cl)
+                For j = k + 1 To cl - 1
+                    If L(j).Kind = TK.Comma Then place -= 1
+                    If place = 0 AndAlso L(j).IsName Then col = j
+                Next
+            End If
+        End If
+        Return col >= 0 AndAlso L(col).IsName AndAlso ctx.IsTextColumn(L(col).Name) AndAlso Not ctx.IsDateColumn(L(col).Name)
     End Function
 
     Private Function NormalizeDateLiteral(ByVal s As String) As String

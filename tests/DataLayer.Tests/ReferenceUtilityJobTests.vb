@@ -56,6 +56,18 @@ Public Class ReferenceUtilityJobTests
     End Sub
 
     <Fact>
+    Public Sub ACheckLayoutsTestCharactersAreKeptAsTyped()
+        ' As the check layout window saves a field's test characters typed as a date and reads the layout again (U1).
+        Dim layout As New WIC.FoodInstruments.CheckLayout With {.LayoutID = 1, .ChecksPerPage = 3, .CheckHeight = 1050, .CheckItemOffset = 50, .ModifyUserId = "tester", .ModifyDttm = Now}
+        layout.CheckLayoutDetails.Add(New WIC.FoodInstruments.CheckLayoutDetail With {.LayoutID = 1, .FieldID = 1, .XPosition = 100, .YPosition = 100, .FontID = 1, .TestCharacters = "12/01/2026"})
+
+        Call New WIC.FoodInstruments.FoodInstrumentsManager().SaveCheckLayout(layout)
+
+        Dim fields As DataTable = New WIC.Utilities.SystemManager().GetSprocDataSet("uspGetCheckLayout", New String()() {}).Tables(4)
+        Assert.Equal({"12/01/2026", "01/01/2025"}, {CStr(fields.Select("FieldID = 1").Single()("TestCharacters")), CStr(fields.Select("FieldID = 3").Single()("TestCharacters"))})
+    End Sub
+
+    <Fact>
     Public Sub ALogoAddedIsListedWithItsImage()
         ' As the images and logos window adds one and opens it again (U6).
         Dim manager As New WIC.Vendor.VendorManager()
