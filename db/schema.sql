@@ -10816,19 +10816,15 @@ CREATE TABLE V_VENDOR_VIOLATIONS_REPORTITEMS (
     SANCTIONPOINTS int NULL
 );
 
--- V_VENDOR_WITHOUT_MONITORING_REPORTITEMS (a view in the product; a table here): Mapping/VendorWithoutMonitoringReportListItemMapping.vb
-CREATE TABLE V_VENDOR_WITHOUT_MONITORING_REPORTITEMS (
-    StaffName varchar(10) NULL,
-    VendorId varchar(6) NULL,
-    VendorName varchar(50) NULL,
-    VisitType varchar(135) NULL,
-    LastVisitDate datetime NULL,
-    VisitReason varchar(135) NULL,
-    ViolationDescription varchar(135) NULL,
-    SanctionPoints int NULL,
-    MonitoringVisitId int NULL,
-    StartDate datetime NULL
-);
+-- V_VENDOR_WITHOUT_MONITORING_REPORTITEMS: Mapping/VendorWithoutMonitoringReportListItemMapping.vb (the Vendors without
+-- Monitoring Visits report); each vendor's last monitoring visit (its latest VISITDATE) as V_VENDOR_MONITORING_REPORTITEMS
+-- reads it, with the start date of the visit's event (the report's date range filters on it).
+CREATE VIEW V_VENDOR_WITHOUT_MONITORING_REPORTITEMS AS
+SELECT m.StaffName, m.VendorId, m.VendorName, m.VisitType, m.VisitDate AS LastVisitDate, m.VisitReason,
+       m.ViolationDescription, m.SanctionPoints, m.MonitoringVisitId, e.STARTDATE AS StartDate
+FROM V_VENDOR_MONITORING_REPORTITEMS m
+JOIN EVENT e ON e.EVENTID = m.MonitoringVisitId
+WHERE m.VisitDate = (SELECT MAX(l.VISITDATE) FROM MONITORINGVISIT l WHERE l.VENDORID = m.VendorId);
 
 -- V_VIOLATION_SUMMARY: Mapping/ViolationSummaryListItemMapping.vb (the Violation Summary report); each violation of a
 -- vendor with its primary agency (VENDORLAASSOCIATION PRIMARYAGENCY 'Y'), its type's description, its sanction points,

@@ -226,17 +226,22 @@ Public Class VendorEventsAndReportsJobTests
     End Sub
 
     ''' <summary>VendorList > File > Reports > Vendors without Monitoring Visits (040 frmVendorReports): the report opens the
-    ''' first commit's dialog made for it, and its data call is served, its rows read into its definition.</summary>
+    ''' first commit's dialog made for it, and its data call is served, its rows read into its definition: a vendor's last
+    ''' monitoring visit (V_VENDOR_WITHOUT_MONITORING_REPORTITEMS).</summary>
     <Fact>
     Public Sub AReportWithItsOwnDialogOpensItAndReadsItsRows()
-        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO V_VENDOR_WITHOUT_MONITORING_REPORTITEMS (VendorId, VendorName, StartDate) VALUES ('552', 'Cedar Foods', '2026-10-05')")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('552', 'Cedar Foods', '3')")
+        For Each visitDate In {#10/2/2026#, #10/5/2026#}
+            Call New VendorServicesAgent().SaveMonitoringVisitEvent(visitDate, "Monitoring Visit", "11", New MonitoringVisit With {.VendorId = "552", .MonitorResourceID = 1, .VisitDate = visitDate})
+        Next
         Dim report = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendors without Monitoring Visits")
 
         Using dialog = report.Dialog()
             Assert.IsType(Of WIC.Windows.Vendor.frmGenerateVendorWithoutMonitoringVisit)(dialog)
         End Using
         Dim definition = Assert.IsType(Of WIC.Windows.Vendor.VendorWithoutMonitoringReportDefinition)(report.Define(#10/1/2026#, #10/31/2026#, {}))
-        Assert.Equal("552", CType(definition.Data, VendorWithoutMonitoringReportListItems).Cast(Of VendorWithoutMonitoringReportListItem)().Single().VendorId)
+        Dim row = CType(definition.Data, VendorWithoutMonitoringReportListItems).Cast(Of VendorWithoutMonitoringReportListItem)().Single(Function(i) i.VendorId = "552")
+        Assert.Equal("552 Cedar Foods " & #10/5/2026#, row.VendorId & " " & row.VendorName & " " & row.LastVisitDate)
     End Sub
 
     ''' <summary>VendorList > File > Reports > Default Food Package (040 frmVendorReports): the shipped food packages are read
