@@ -10082,6 +10082,14 @@ CREATE TABLE VQSRESPONSE (
     PRIMARY KEY (VQSRESPONSEID)
 );
 
+-- v_Vendor_Addresses (059 VendorManager GetVendorListings; VendorList > Reports > Vendor Listing): each vendor's physical
+-- address (AddressCrossRef of table VENDOR, type Phys).
+CREATE VIEW v_Vendor_Addresses AS
+SELECT CAST(x.TableKey AS varchar(6)) AS VendorID, a.Address1 AS PHYSICALADDRESS1, a.Address2 AS PHYSICALADDRESS2,
+       a.City AS PHYSICALCITY, a.StateCd AS PHYSICALSTATECD, a.ZIPCode AS PHYSICALZIPCODE, a.CountyCd AS COUNTYCD
+FROM AddressCrossRef x JOIN Address a ON a.AddressID = x.AddressID
+WHERE x.TableName = 'VENDOR' AND x.AddressType = 'Phys';
+
 -- V_ACTIONDATES: Mapping/ActionDateListMapping.vb; the action dates saved (040 Manage Action Dates lists them, so that
 -- a changed one is saved over its row).
 CREATE VIEW V_ACTIONDATES AS
@@ -10295,11 +10303,10 @@ CREATE TABLE V_REDEMPTION_HISTORY (
 -- status (STATUSHISTORY, which the vendor's save writes on a status change) and its primary agency's name
 -- (VENDORLAASSOCIATION PRIMARYAGENCY 'Y').
 CREATE VIEW V_TERMINATED_VENDORS AS
-SELECT v.VENDORID, v.TRADENAME AS VendorName, pa.Address1 AS PHYSICALADDRESS1, pa.Address2 AS PHYSICALADDRESS2,
-       pa.City AS PHYSICALCITY, pa.ZIPCode AS PHYSICALZIPCODE, sh.DATEOFCHANGE AS TerminationDate, a.NAME AS AgencyName
+SELECT v.VENDORID, v.TRADENAME AS VendorName, ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2,
+       ad.PHYSICALCITY, ad.PHYSICALZIPCODE, sh.DATEOFCHANGE AS TerminationDate, a.NAME AS AgencyName
 FROM VENDOR v
-LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = v.VENDORID AND px.AddressType = 'Phys'
-LEFT JOIN Address pa ON pa.AddressID = px.AddressID
+LEFT JOIN v_Vendor_Addresses ad ON v.VENDORID = ad.VendorID
 LEFT JOIN STATUSHISTORY sh ON sh.STATUSHISTORYID = (SELECT h.STATUSHISTORYID FROM STATUSHISTORY h WHERE h.VENDORID = v.VENDORID
           AND h.STATUS = '4' ORDER BY h.DATEOFCHANGE DESC, h.STATUSHISTORYID DESC LIMIT 1)
 LEFT JOIN VENDORLAASSOCIATION la ON la.VENDORID = v.VENDORID AND la.PRIMARYAGENCY = 'Y'
@@ -10341,13 +10348,12 @@ CREATE TABLE V_TIP_REPORT (
 -- each training a vendor attended (TRAININGATTENDED, as Training Attended saves it), with the vendor's trade name and
 -- physical address and the training type's description.
 CREATE VIEW V_TRAINING_HISTORY AS
-SELECT t.VENDORID AS VENDORID, v.TRADENAME AS VendorName, a.Address1 AS PHYSICALADDRESS1, a.Address2 AS PHYSICALADDRESS2,
-       a.City AS PHYSICALCITY, a.ZIPCode AS PHYSICALZIPCODE, t.FISCALYEAR AS FiscalYear, t.DATEATTENDED AS DateAttended,
+SELECT t.VENDORID AS VENDORID, v.TRADENAME AS VendorName, ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2,
+       ad.PHYSICALCITY, ad.PHYSICALZIPCODE, t.FISCALYEAR AS FiscalYear, t.DATEATTENDED AS DateAttended,
        d.DESCRIPTION AS Description
 FROM TRAININGATTENDED t
 JOIN VENDOR v ON v.VENDORID = t.VENDORID
-LEFT JOIN AddressCrossRef x ON x.TableName = 'VENDOR' AND x.TableKey = t.VENDORID AND x.AddressType = 'Phys'
-LEFT JOIN Address a ON a.AddressID = x.AddressID
+LEFT JOIN v_Vendor_Addresses ad ON t.VENDORID = ad.VendorID
 LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'TRAININGTYPE' AND d.EXTERNALID = t.TRAININGTYPE
 WHERE t.ATTENDED = 'Y';
 
@@ -10442,8 +10448,8 @@ SELECT v.ACCOUNTNUMBER, v.ANNUALFOODSALES, CAST(v.ANNUALGROSSSALES AS decimal(18
        NULL AS AUTHORIZEDAGENTLASTNAME, v.BANKNAME, v.BANKTRANSITNUMBER, v.CASHIERS, v.CENSUSTRACT, v.CHECKOUTREGISTERS,
        v.CONTRACTSTARTDATE, co.NAME AS COUNTY, v.DATEINITCONTRACT, v.DIRECTIONS, v.ELECTRONICSCANNERS, v.FEDERALTAXNUMBER,
        ma.Address1 AS MAILINGADDRESS1, ma.Address2 AS MAILINGADDRESS2, ma.City AS MAILINGCITY, ma.StateCd AS MAILINGSTATECD,
-       ma.ZIPCode AS MAILINGZIPCODE, pa.Address1 AS PHYSICALADDRESS1, pa.Address2 AS PHYSICALADDRESS2, pa.City AS PHYSICALCITY,
-       pa.StateCd AS PHYSICALSTATECD, pa.ZIPCode AS PHYSICALZIPCODE, v.EMAILADDRESS, v.FAXNBR, CAST(v.SQUAREFOOTAGE AS decimal(18,2)) AS SQUAREFOOTAGE, v.STAMPNUMBER,
+       ma.ZIPCode AS MAILINGZIPCODE, ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2, ad.PHYSICALCITY,
+       ad.PHYSICALSTATECD, ad.PHYSICALZIPCODE, v.EMAILADDRESS, v.FAXNBR, CAST(v.SQUAREFOOTAGE AS decimal(18,2)) AS SQUAREFOOTAGE, v.STAMPNUMBER,
        v.STATESALESTAXNUMBER, v.TELEPHONE, v.TRADENAME, v.VENDORID, NULL AS WICCONTACTFIRSTNAME, NULL AS WICCONTACTLASTNAME,
        NULL AS FRIDAYCLOSE, NULL AS FRIDAYOPEN, v.CREATEDTTM, v.CREATEUSERID, NULL AS MONDAYCLOSE, NULL AS MONDAYOPEN,
        NULL AS SATURDAYCLOSE, NULL AS SATURDAYOPEN, NULL AS SUNDAYCLOSE, NULL AS SUNDAYOPEN, NULL AS THURSDAYCLOSE,
@@ -10453,11 +10459,10 @@ SELECT v.ACCOUNTNUMBER, v.ANNUALFOODSALES, CAST(v.ANNUALGROSSSALES AS decimal(18
        NULL AS FOLLOWUPSANCTIONS, NULL AS MILKWHOLESALER, NULL AS PHARMACYWHOLESALER, NULL AS FORMULAWHOLESALER,
        NULL AS SHAREDCLINICS, NULL AS OTHERWICPROGRAMS
 FROM VENDOR v
-LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = v.VENDORID AND px.AddressType = 'Phys'
-LEFT JOIN Address pa ON pa.AddressID = px.AddressID
+LEFT JOIN v_Vendor_Addresses ad ON v.VENDORID = ad.VendorID
 LEFT JOIN AddressCrossRef mx ON mx.TableName = 'VENDOR' AND mx.TableKey = v.VENDORID AND mx.AddressType = 'Mail'
 LEFT JOIN Address ma ON ma.AddressID = mx.AddressID
-LEFT JOIN COUNTY co ON co.COUNTYCD = COALESCE(pa.CountyCd, v.HEALTHCOUNTYCD)
+LEFT JOIN COUNTY co ON co.COUNTYCD = COALESCE(ad.COUNTYCD, v.HEALTHCOUNTYCD)
 LEFT JOIN REFERENCEDICTIONARY st ON st.CATEGORY = 'STATUS' AND st.EXTERNALID = v.CURRENTSTATUS
 LEFT JOIN PEERGROUP pg ON pg.PEERGROUP = v.PEERGROUP;
 
@@ -10488,8 +10493,8 @@ LEFT JOIN COUNTY c ON c.COUNTYCD = a.CountyCd;
 -- once per rejection reason it has (VOUCHERRECONCILIATIONREJECTION, the REJECTREASON text), with the batch's count and
 -- totals and the vendor's name, telephone and physical address.
 CREATE VIEW V_VENDOR_BILLING_STMT_REPORTITEMS AS
-SELECT b.VENDORID, v.TRADENAME, pa.Address1 AS PHYSICALADDRESS1, pa.Address2 AS PHYSICALADDRESS2, pa.City AS PHYSICALCITY,
-       pa.StateCd AS PHYSICALSTATECD, pa.ZIPCode AS PHYSICALZIPCODE, v.TELEPHONE, r.SERIALNO, b.VOUCHERBATCHID,
+SELECT b.VENDORID, v.TRADENAME, ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2, ad.PHYSICALCITY,
+       ad.PHYSICALSTATECD, ad.PHYSICALZIPCODE, v.TELEPHONE, r.SERIALNO, b.VOUCHERBATCHID,
        b.NUMBERVOUCHERS, r.REJECTVOUCHER, r.PRESENTMENTAMT, r.PAIDAMT, b.DATEOPENED, j.REJECTIONCODE,
        b.TOTALPRESENTMENTAMT, b.TOTALPAIDAMT, d.DESCRIPTION AS REJECTIONREASON
 FROM VOUCHERBATCH b
@@ -10497,16 +10502,15 @@ JOIN VOUCHERRECONCILIATION r ON r.VOUCHERBATCHID = b.VOUCHERBATCHID
 LEFT JOIN VOUCHERRECONCILIATIONREJECTION j ON j.VOUCHERRECONCILIATIONID = r.VOUCHERRECONCILIATIONID
 LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'REJECTREASON' AND d.EXTERNALID = j.REJECTIONCODE
 LEFT JOIN VENDOR v ON v.VENDORID = b.VENDORID
-LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = b.VENDORID AND px.AddressType = 'Phys'
-LEFT JOIN Address pa ON pa.AddressID = px.AddressID;
+LEFT JOIN v_Vendor_Addresses ad ON b.VENDORID = ad.VendorID;
 
 -- V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS: Mapping/CivilMoneyPenaltyListItemMapping.vb (VendorList's Civil Money Penalties
 -- report). Each penalty (VENDORCIVILMONEYPENALTY, saved under its follow-up activity by 064 frmCivilMoneyPenalty) with its
 -- vendor's stamp number, name and physical address, and the checks of the collections below it (VENDORCOLLECTION, under
 -- the penalty in FOLLOWUPRELATIONSHIP): their sum paid, the last received and the balance left.
 CREATE VIEW V_VENDOR_CIVIL_MONEY_PENALTY_REPORTITEMS AS
-SELECT c.VENDORID, v.STAMPNUMBER, v.TRADENAME, pa.Address1 AS PHYSICALADDRESS1, pa.Address2 AS PHYSICALADDRESS2,
-       pa.City AS PHYSICALCITY, pa.StateCd AS PHYSICALSTATECD, pa.ZIPCode AS PHYSICALZIPCODE, c.PENALTYDATE, c.STAFFMEMBER,
+SELECT c.VENDORID, v.STAMPNUMBER, v.TRADENAME, ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2,
+       ad.PHYSICALCITY, ad.PHYSICALSTATECD, ad.PHYSICALZIPCODE, c.PENALTYDATE, c.STAFFMEMBER,
        c.DAYSDQ, c.PENALTYASSESSED, CAST(k.PAIDAMOUNT AS decimal(18,2)) AS PAIDAMOUNT, k.RECEIVEDDATE,
        CAST(c.PENALTYASSESSED - COALESCE(k.PAIDAMOUNT, 0) AS decimal(18,2)) AS UNPAIDAMOUNT
 FROM VENDORCIVILMONEYPENALTY c
@@ -10514,8 +10518,7 @@ LEFT JOIN (SELECT r.PARENTFOLLOWUPACTIVITYID, SUM(n.CHECKAMOUNT) AS PAIDAMOUNT, 
            FROM FOLLOWUPRELATIONSHIP r JOIN VENDORCOLLECTION n ON n.COLLECTIONID = r.CHILDFOLLOWUPACTIVITYID
            GROUP BY r.PARENTFOLLOWUPACTIVITYID) k ON k.PARENTFOLLOWUPACTIVITYID = c.CIVILMONEYPENALTYID
 LEFT JOIN VENDOR v ON v.VENDORID = c.VENDORID
-LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = c.VENDORID AND px.AddressType = 'Phys'
-LEFT JOIN Address pa ON pa.AddressID = px.AddressID;
+LEFT JOIN v_Vendor_Addresses ad ON c.VENDORID = ad.VendorID;
 
 -- V_VENDOR_COMPLAINT (059 Mapping/VendorComplaintReportListItemMapping.vb; VendorList's Vendor Complaints report): each
 -- complaint (COMPLAINT, saved under its event by 064 frmComplaint) with its type, its vendor, the vendor's WIC contact
@@ -10590,14 +10593,6 @@ SELECT CAST(x.TableKey AS varchar(6)) AS VENDORID, IFNULL(c.FirstName, '') || ' 
        NULL AS OWNERNAME2, x.CreateDtTm AS CREATEDTTM
 FROM ContactCrossRef x JOIN Contact c ON c.ContactID = x.ContactID
 WHERE x.TableName = 'VENDOR' AND x.ContactType = 'Owner' AND x.Active = 'Y';
-
--- v_Vendor_Addresses (059 VendorManager GetVendorListings; VendorList > Reports > Vendor Listing): each vendor's physical
--- address (AddressCrossRef of table VENDOR, type Phys).
-CREATE VIEW v_Vendor_Addresses AS
-SELECT CAST(x.TableKey AS varchar(6)) AS VendorID, a.Address1 AS PHYSICALADDRESS1, a.Address2 AS PHYSICALADDRESS2,
-       a.City AS PHYSICALCITY, a.StateCd AS PHYSICALSTATECD, a.ZIPCode AS PHYSICALZIPCODE, a.CountyCd AS COUNTYCD
-FROM AddressCrossRef x JOIN Address a ON a.AddressID = x.AddressID
-WHERE x.TableName = 'VENDOR' AND x.AddressType = 'Phys';
 
 -- V_AUTHORIZED_VENDORS: Mapping/AuthorizedVendorListItemMapping.vb (040 Vendor Reports > Authorized Vendors): each vendor
 -- authorized (AUTHORIZATIONDATE) and enrolled (status 3) with its primary local agency (VENDORLAASSOCIATION), physical
@@ -10760,40 +10755,37 @@ WHERE x.TableName = 'VENDOR' AND x.ContactType = 'Owner';
 -- Pending Price Lists); each price list of a vendor (VENDORPRICELIST, as the folder's Food Pricing saves it) with the
 -- vendor's trade name, telephone and physical address.
 CREATE VIEW V_VENDOR_PENDING_PRICELISTITEMS AS
-SELECT p.VENDORID AS VendorId, v.TRADENAME AS TradeName, a.Address1 AS PhysicalAddress1, a.Address2 AS PhysicalAddress2,
-       a.City AS PhysicalCity, a.ZIPCode AS PhysicalZipCode, v.TELEPHONE AS TelePhone, p.PRICELISTDATE AS PricelistDate
+SELECT p.VENDORID AS VendorId, v.TRADENAME AS TradeName, ad.PHYSICALADDRESS1 AS PhysicalAddress1, ad.PHYSICALADDRESS2 AS PhysicalAddress2,
+       ad.PHYSICALCITY AS PhysicalCity, ad.PHYSICALZIPCODE AS PhysicalZipCode, v.TELEPHONE AS TelePhone, p.PRICELISTDATE AS PricelistDate
 FROM VENDORPRICELIST p
 JOIN VENDOR v ON v.VENDORID = p.VENDORID
-LEFT JOIN AddressCrossRef x ON x.TableName = 'VENDOR' AND x.TableKey = p.VENDORID AND x.AddressType = 'Phys'
-LEFT JOIN Address a ON a.AddressID = x.AddressID;
+LEFT JOIN v_Vendor_Addresses ad ON p.VENDORID = ad.VendorID;
 
 -- V_VENDOR_RANKING_BY_CHECKS_REDEEMED: Mapping/VendorRankingListItemMapping.vb (VendorList > Reports > Vendor Ranking by
 -- Number / Value of Checks Redeemed); each month's redemptions of a vendor (REDEMPTIONHISTORY) with its peer group, trade
 -- name, physical address and primary local agency.
 CREATE VIEW V_VENDOR_RANKING_BY_CHECKS_REDEEMED AS
 SELECT v.PEERGROUP AS PEERGROUP, pg.DESCRIPTION AS DESCRIPTION, v.TRADENAME AS TRADENAME, r.VENDORID AS VENDORID,
-       a.Address1 AS PHYSICALADDRESS1, a.Address2 AS PHYSICALADDRESS2, a.City AS PHYSICALCITY, a.StateCd AS PHYSICALSTATECD,
-       a.ZIPCode AS PHYSICALZIPCODE,
+       ad.PHYSICALADDRESS1, ad.PHYSICALADDRESS2, ad.PHYSICALCITY, ad.PHYSICALSTATECD,
+       ad.PHYSICALZIPCODE,
        (SELECT MIN(la.AGENCYID) FROM VENDORLAASSOCIATION la WHERE la.VENDORID = r.VENDORID AND la.PRIMARYAGENCY = 'Y') AS AGENCYID,
        r.MONTHOFREDEMPTION AS MONTHOFREDEMPTION, r.NUMFIREDEEMED AS NUMFIREDEEMED, r.AMOUNTOFFIREDEEMED AS AMOUNTOFFIREDEEMED
 FROM REDEMPTIONHISTORY r
 JOIN VENDOR v ON v.VENDORID = r.VENDORID
 LEFT JOIN PEERGROUP pg ON pg.PEERGROUP = v.PEERGROUP
-LEFT JOIN AddressCrossRef x ON x.TableName = 'VENDOR' AND x.TableKey = r.VENDORID AND x.AddressType = 'Phys'
-LEFT JOIN Address a ON a.AddressID = x.AddressID;
+LEFT JOIN v_Vendor_Addresses ad ON r.VENDORID = ad.VendorID;
 
 -- V_VENDOR_TRAINING_LISTITEMS (059 Mapping/VendorTrainingListItemMapping.vb; the vendors a training is scheduled
 -- for, uspVendorSearch): each vendor with its physical address (Phys), store type, peer group, status code, county
 -- and primary agency (VENDORLAASSOCIATION).
 CREATE VIEW V_VENDOR_TRAINING_LISTITEMS AS
-SELECT v.VENDORID AS VendorId, v.TRADENAME AS TradeName, pa.Address1 AS PhysicalAddress1, pa.Address2 AS PhysicalAddress2,
+SELECT v.VENDORID AS VendorId, v.TRADENAME AS TradeName, ad.PHYSICALADDRESS1 AS PhysicalAddress1, ad.PHYSICALADDRESS2 AS PhysicalAddress2,
        v.STORETYPEID AS StoreType, v.PEERGROUP AS PeerGroup, v.CURRENTSTATUS AS Status,
-       COALESCE(pa.CountyCd, v.HEALTHCOUNTYCD) AS County, pa.City AS City, pa.ZIPCode AS ZipCode,
+       COALESCE(ad.COUNTYCD, v.HEALTHCOUNTYCD) AS County, ad.PHYSICALCITY AS City, ad.PHYSICALZIPCODE AS ZipCode,
        (SELECT MIN(la.AGENCYID) FROM VENDORLAASSOCIATION la WHERE la.VENDORID = v.VENDORID AND la.PRIMARYAGENCY = 'Y') AS AgencyId,
-       pa.StateCd AS StateCode
+       ad.PHYSICALSTATECD AS StateCode
 FROM VENDOR v
-LEFT JOIN AddressCrossRef px ON px.TableName = 'VENDOR' AND px.TableKey = v.VENDORID AND px.AddressType = 'Phys'
-LEFT JOIN Address pa ON pa.AddressID = px.AddressID;
+LEFT JOIN v_Vendor_Addresses ad ON v.VENDORID = ad.VendorID;
 
 -- V_VENDOR_TRAINING_SCHEDULED_ITEMS: Mapping/TrainingScheduledListItemMapping.vb (Training Attended's search); each
 -- training scheduled with its vendor's trade name, status and physical address.
