@@ -290,7 +290,7 @@ Public Class frmEditCorporateOwner
             'If the SSN field is enabled, check for a required field edit.
             If Me.umeSSN.Text.Length = 0 AndAlso parameterManager.IsFieldRequired("Owner Information", "RequireSSN") = True Then
                 oRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.ws, ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.GN_0015_ERRORMSG).Replace("{Control Label}", Me.lblSSN.Text), "", CStr(Me.umeSSN.Tag))
-            ElseIf Me.umeSSN.Text.Length > 0 AndAlso (Me.umeSSN.Text.Replace("-", "").Length <> 9) Then
+            ElseIf Me.umeSSN.Text.Length > 0 AndAlso (Me.umeSSN.Text.Length <> 9) Then
                 oRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.ws, ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.GN_0201_ERRORMSG).Replace("{control label}", Me.lblSSN.Text), "", CStr(Me.umeSSN.Tag))
             End If
 

@@ -585,9 +585,10 @@ Public Class frmOwnerInfo
             Me.Verify()
 
             ' This reverses the blanking done when the form loads. Any column left DBNull gets its
-            ' column default back before saving, unless that default is itself DBNull.
+            ' column default back before saving, unless that default is itself DBNull. A blank box the user passed
+            ' through counts as left so: Mono's binding writes its "" back where Windows Forms writes only a changed value.
             For ctlIndex As Integer = 0 To mWorkingContacts.Columns.Count - 1
-                If IsDBNull(mWorkingContacts(0).Item(ctlIndex)) AndAlso (Not IsDBNull(mWorkingContacts.Columns(ctlIndex).DefaultValue)) Then
+                If (IsDBNull(mWorkingContacts(0).Item(ctlIndex)) OrElse "".Equals(mWorkingContacts(0).Item(ctlIndex))) AndAlso (Not IsDBNull(mWorkingContacts.Columns(ctlIndex).DefaultValue)) Then
                     mWorkingContacts(0).Item(ctlIndex) = mWorkingContacts.Columns(ctlIndex).DefaultValue
                 End If
             Next

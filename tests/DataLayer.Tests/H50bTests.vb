@@ -115,4 +115,44 @@ Public Class H50bTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' VF1: an owner whose store counts are blank (the shipped 103 Paul Pharma), the WIC stores box passed through and OK
+    ''' (064 frmOwnerInfo), is saved with no stores (it stopped on 'Conversion from string "" to type 'Decimal'').
+    ''' </summary>
+    <Fact>
+    Public Sub AnOwnersBlankStoreCountsPassedThroughAreSavedAsNone()
+        WIC.ServiceAgents.ServiceInstance.SystemServices().Url = mServices.Url & "Wic.Services/SystemService.asmx"
+        Dim ds As New WIC.Utilities.dsAddressesAndContacts
+        Dim owner = ds.Contacts.NewContactsRow()
+        owner.ContactCrossRefID = 3 : owner.ContactID = "3" : owner.TableName = "VENDOR" : owner.TableKey = "103" : owner.ContactType = "Owner"
+        owner.FirstName = "Paul" : owner.LastName = "Pharma" : owner.Telephone = "5555550213" : owner.EmailAddress1 = "paul@example.org"
+        owner("WICStores") = DBNull.Value : owner("NonWICStores") = DBNull.Value
+        ds.Contacts.AddContactsRow(owner)
+        ds.AcceptChanges()
+        Dim shown As New List(Of String)
+        Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToList()
+                                        shown.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)))
+                                        box.DialogResult = System.Windows.Forms.DialogResult.OK
+                                    Next
+                                End Sub
+        answer.Start()
+        Dim staff = WIC.Shared.Security.ApplicationManager.CurrentStaffMember
+        WIC.Shared.Security.ApplicationManager.CurrentStaffMember = CType(Activator.CreateInstance(GetType(InfantEditJobTests).GetNestedType("AllowedStaffMember", Reflection.BindingFlags.NonPublic), True), WIC.Security.IStaffMember)
+        Using form As New WIC.Windows.Vendor.frmOwnerInfo With {.ProgramMode = WIC.Windows.Common.FormModeTypeEnum.Edit, .ContactCrossRefID = 3, .AddressesAndContacts = ds, .VendorID = "103", .VendorName = "Capital Pharmacy"}
+            form.Show()
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            Dim stores = form.Controls.Find("umeNumberOfWICStoresOwned", True).Single()
+            stores.GetType().GetMethod("OnValidating", flags).Invoke(stores, New Object() {New System.ComponentModel.CancelEventArgs()})
+            form.GetType().GetMethod("btnOK_Click", flags).Invoke(form, New Object() {Nothing, EventArgs.Empty})
+        End Using
+        answer.Stop()
+        WIC.Shared.Security.ApplicationManager.CurrentStaffMember = staff
+
+        Assert.Empty(shown)
+        Dim saved = mServices.NewCentralHelper().ExecuteDataSet("SELECT WICStores, NonWICStores FROM Contact WHERE ContactID = 3").Tables(0).Rows(0)
+        Assert.Equal("0 0", saved(0).ToString() & " " & saved(1).ToString())
+    End Sub
+
 End Class

@@ -657,7 +657,9 @@ Public Class VendorListOnlineJobTests
         For Each typed As String In {"900440044", "90044004"}
             Using form As New WIC.Windows.Vendor.frmEditCorporateOwner()
                 Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                CType(form.GetType().GetProperty("umeSSN", flags).GetValue(form), System.Windows.Forms.Control).Text = typed
+                Dim ssn = CType(form.GetType().GetProperty("umeSSN", flags).GetValue(form), Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEdit)
+                ssn.DataMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw   ' as the window's Load sets it
+                ssn.Text = typed
                 Try
                     form.GetType().GetMethod("Verify", flags).Invoke(form, Nothing)
                     refused.Add(False)

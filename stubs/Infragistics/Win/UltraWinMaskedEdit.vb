@@ -457,6 +457,13 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
             End If
         End Sub
 
+        ' A click gives the box the focus, as it does in Windows; Mono's masked box takes none on the first click after
+        ' a message box shown by a button of the form (frmEditCorporateOwner's Percent Owned took no key after OK's error).
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            If Not Focused AndAlso CanFocus Then Focus()
+            MyBase.OnMouseDown(e)
+        End Sub
+
         Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
             MyBase.OnMouseEnter(e)
             RaiseEvent MouseEnterElement(Me, New UIElementEventArgs(New UIElement(Me, Me, Nothing)))
