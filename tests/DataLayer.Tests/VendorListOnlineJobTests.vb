@@ -672,6 +672,36 @@ Public Class VendorListOnlineJobTests
         Assert.Equal({False, True}, refused)
     End Sub
 
+    ''' <summary>Manage Corporate Parents > owner Add (064 frmEditCorporateOwner): OK with Percent Owned empty stops on its
+    ''' message; a click on Percent Owned then gives it the focus, so the percent typed goes in (it went nowhere).</summary>
+    <Fact>
+    Public Sub PercentOwnedClickedAfterOksMessageTakesTheFocus()
+        Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToList()
+                                        box.DialogResult = System.Windows.Forms.DialogResult.OK
+                                    Next
+                                End Sub
+        answer.Start()
+        Using form As New WIC.Windows.Vendor.frmEditCorporateOwner()
+            form.Show()
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            Dim click = Sub(c As System.Windows.Forms.Control)
+                            For Each msg As Integer In {&H201, &H202}
+                                Dim m = System.Windows.Forms.Message.Create(c.Handle, msg, New IntPtr(If(msg = &H201, 1, 0)), New IntPtr((5 << 16) Or 5))
+                                c.GetType().GetMethod("WndProc", flags).Invoke(c, New Object() {m})
+                                System.Windows.Forms.Application.DoEvents()
+                            Next
+                        End Sub
+            Dim percent = CType(form.GetType().GetProperty("umePercentOwned", flags).GetValue(form), System.Windows.Forms.Control)
+            click(percent)
+            click(CType(form.GetType().GetProperty("btnOK", flags).GetValue(form), System.Windows.Forms.Control))
+            click(percent)
+            Assert.True(percent.Focused)
+        End Using
+        answer.Stop()
+    End Sub
+
     ''' <summary>Manage Geographic Areas > Custom Defined Areas (040 ctlGeographicAreaWizardStep1): a blank row added to the
     ''' grid (flagged I, as Mono adds one on a click in the grid), Delete, Yes: the row leaves the areas, and the grid.</summary>
     <Fact>
