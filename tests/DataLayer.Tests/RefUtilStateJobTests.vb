@@ -111,6 +111,17 @@ Public Class RefUtilStateJobTests
     End Sub
 
     <Fact>
+    Public Sub AHighRiskVolumeScoreSavedIsListed()
+        ' Issue 101: High Risk Volume Scores > Add (OK saves it, then the list reloads).
+        Dim sent As String = Nothing
+        Call New Translator().toXML(New WIC.Utilities.HighRiskVolumeScore With {.EffectiveDate = #12/1/2026#, .VolumeScore = 7, .LowAmount = 100, .HighAmount = 250}, sent)
+        ServiceInstance.SystemServices().SaveHighRiskVolumeScore(sent)
+        Dim scores As New WIC.Utilities.HighRiskVolumeScores
+        Call New Translator().fromXML(ServiceInstance.SystemServices().GetAllHighRiskVolumeScores(), scores)
+        Assert.Equal("7 100 250", scores.Cast(Of WIC.Utilities.HighRiskVolumeScore)().Select(Function(s) s.VolumeScore & " " & s.LowAmount & " " & s.HighAmount).Single())
+    End Sub
+
+    <Fact>
     Public Sub AMARCalculationMethodChangedIsSaved()
         ' V8 MAR Calculation Method: the cereal UPC's method changed (flag U) and saved, as the window sends the data set.
         Dim methods As New WIC.FoodInstruments.dsEBTMARCalculationMethod

@@ -20,9 +20,9 @@ Public Class HighRiskVolumeScoreMapping
             .TableName = "HIGHRISKVOLSCORE"
             ' EffectiveDate and VolumeScore together form the key: one row per score per date.
             .Add(New FieldMapping("EffectiveDate", "EFFECTIVEDATE", True, , DataType.Date))
-            .Add(New FieldMapping("VolumeScore", "VOLUMESCORE", True, , DataType.Decimal))
-            .Add(New FieldMapping("LowAmount", "LOWAMOUNT", , , DataType.Decimal, 5))
-            .Add(New FieldMapping("HighAmount", "HIGHAMOUNT", , , DataType.Decimal, 5))
+            .Add(New FieldMapping("VolumeScore", "VOLUMESCORE", True, "Decimal", DataType.Decimal))
+            .Add(New FieldMapping("LowAmount", "LOWAMOUNT", , "Decimal", DataType.Decimal, 5))
+            .Add(New FieldMapping("HighAmount", "HIGHAMOUNT", , "Decimal", DataType.Decimal, 5))
             'AUDIT...
             .Add(New FieldMapping("CreateUser", "CREATEUSERID", , , DataType.String, 20, FieldMapping.FieldTypeEnum.CreateUserId))
             .Add(New FieldMapping("CreateDate", "CREATEDTTM", , , DataType.Date, , FieldMapping.FieldTypeEnum.CreateDate))
