@@ -920,7 +920,7 @@ INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, A
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('REGISTERTOVOTE', 'Y', 'Yes', 1, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('REGISTERTOVOTE', 'N', 'No', 2, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('REGISTERTOVOTE', 'D', 'Declined to answer', 3, 'Y', 'Y', 'N');
-INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('DOCMNTLANG', '3', 'English', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('DOCMNTLANG', '3', 'English', 1, 'Y', 'Y', 'N'), ('DOCMNTLANG', 'A', 'Spanish', 2, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('HOWHEARD', '1', 'Friend or relative', 1, 'Y', 'Y', 'N');
 INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('HOWHEARD', '2', 'Doctor or clinic', 2, 'Y', 'Y', 'N');
 -- The dictionary categories the state keeps up in the reference utility (066 frmManagerReferenceDictionaryItems lists
@@ -2091,10 +2091,10 @@ INSERT INTO RISKFACTORREFERENCE (RISKFACTORID, WICSTATUS, AGECATEGORYID, AMOUNTB
 SELECT r.RISKFACTORID, r.WICSTATUS, a.AGECATEGORYID, r.AMOUNTBREASTFEEDING, r.AmountBreastfeeding2, r.PRIORITY, r.DFPPRIORITY, r.HIGHRISK, r.DESCRIPTION, r.ASSIGNMENTMETHOD, r.FOODPACKAGEID, r.EFFECTIVEDATE, r.EXPIRATIONDATE
 FROM RISKFACTORREFERENCE r JOIN AGECATEGORY a ON a.WICSTATUS = 'I' AND a.AGECATEGORYID <> '1' WHERE r.WICSTATUS = 'I' AND r.AGECATEGORYID = '1';
 
--- The languages (dictionary LANGUAGE): the clinic's default language (SERVICESITE.DEFAULTLANGUAGE '3' above: English as the notices read it), a
+-- The languages (dictionary LANGUAGE): the clinic's default language (SERVICESITE.DEFAULTLANGUAGE '3' above: English as the notices read it; 'A' Spanish, which picks the notices' Spanish templates), a
 -- household's preferred language and a group class's language read their descriptions here; the day's schedule
 -- (043 CalendarManager.GetSchedules, 005 frmViewAppointments) lists a class's enrollments only through this join.
-INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('LANGUAGE', '3', 'English', 1, 'Y', 'Y', 'N');
+INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('LANGUAGE', '3', 'English', 1, 'Y', 'Y', 'N'), ('LANGUAGE', 'A', 'Spanish', 2, 'Y', 'Y', 'N');
 
 -- ParticipantFolder (011) issuing food benefits (F5: IssueChecks -> 009 frmChecksIssuance -> CheckProcess
 -- GetQualifiedMembers / DetermineBenefits / DistributeFoodInstrumentsForHousehold / PrepareForPrint, frmCaptureSignature;
@@ -2249,8 +2249,8 @@ INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, AGENCYID, SERVICESITEID, LASTNAME, 
 -- Their households (a participant's save reads the member's household: Y6 resolving a potential duplicate ends one; P2
 -- the demographics page asks for the household's language and how it heard about WIC).
 INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, STATECD, ZIPCODE, COUNTYCD, LEGALMUNICIPALITYID, LOCALMUNICIPALITYID, MAILADDRESS, MAILCITY, MAILSTATE, MAILZIP, HOMELESS, MIGRANT, AUTHREPLASTNAME, AUTHREPFIRSTNAME, HOWHEARDABOUTWIC, HOUSEHOLDSIZE, LANGUAGE1, LANGUAGE1READ, LANGUAGE1SPOKEN, LANGUAGEPREFERENCE, INTERPRETERNEEDED) VALUES
-    ('00000101', '4 Oak Road', 'ZZ', '990010000', '001', '0001', '0001', '4 Oak Road', 'Capital City', 'ZZ', '990010000', 'N', 'N', 'Rivera', 'Luis', '1', 2, 'E', 'Y', 'Y', 'E', 'N'),
-    ('00000102', '9 Pine Lane', 'ZZ', '990020000', '001', '0001', '0001', '9 Pine Lane', 'Capital City', 'ZZ', '990020000', 'N', 'N', 'Moss', 'Lee', '1', 1, 'E', 'Y', 'Y', 'E', 'N');
+    ('00000101', '4 Oak Road', 'ZZ', '990010000', '001', '0001', '0001', '4 Oak Road', 'Capital City', 'ZZ', '990010000', 'N', 'N', 'Rivera', 'Luis', '1', 2, '3', 'Y', 'Y', '3', 'N'),
+    ('00000102', '9 Pine Lane', 'ZZ', '990020000', '001', '0001', '0001', '9 Pine Lane', 'Capital City', 'ZZ', '990020000', 'N', 'N', 'Moss', 'Lee', '1', 1, '3', 'Y', 'Y', '3', 'N');
 -- Their ids are of the form GetNextWicId and GetNextHouseholdId hand out (eight digits: the certification's income step
 -- reads a WIC id as a number); the members and households registered next take the numbers after them.
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('MEMBER', 102), ('HOUSEHOLD', 102);
