@@ -31,4 +31,19 @@ Public Class AppointmentBookingJobTests
         Assert.False(calendar.IsAppointmentScheduledByStatewicid("20000002", Today.AddDays(8), "0930", 30))
     End Sub
 
+    ''' <summary>P4 Print Appointment Notice (005 ctlAppointments, frmGenerateAppointmentNotice) for the shipped Ana Rivera:
+    ''' her booked appointment lists her household's language as the English code the notice sends ('3').</summary>
+    <Fact>
+    Public Sub TheShippedHouseholdsAppointmentGoesToTheEnglishNotice()
+        Dim calendar = Instance.CalendarServicesAgent()
+        Dim appointment As New WIC.Calendar.Appointment
+        appointment.AgencyId = "010" : appointment.ClinicId = "011" : appointment.AppointmentTypeId = 1 : appointment.ResourceId = 1 : appointment.ResourceColumn = 1
+        appointment.ApptDate = Today.AddDays(9) : appointment.AppointmentTime = "1030" : appointment.Duration = 15
+        appointment.HouseholdId = "00000101" : appointment.StateWicId = "00000101"
+        calendar.SaveAppointment(appointment)
+
+        Dim booked = calendar.GetSchedules("010", String.Empty, Nothing, "00000101", 0).Cast(Of WIC.Calendar.ScheduleListItem)().First()
+        Assert.Equal("3", booked.LanguagePreferred)
+    End Sub
+
 End Class
