@@ -341,4 +341,33 @@ Public Class VendorFolderJobTests
         Assert.True(generator.VendorLetterCount > 0)
     End Sub
 
+    ''' <summary>Issue 102: the template of each vendor letter (LetterMailMergeGenerator) is in Templates/ and each of its
+    ''' «fields» is one its letter's definition merges.</summary>
+    <Fact>
+    Public Sub EachVendorLettersTemplateIsShippedWithTheFieldsItsLetterMerges()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim infos As New VendorInfos
+        infos.Add(CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("104"), GetType(VendorInfo)), VendorInfo))
+        Dim definitions As New List(Of WIC.MailMerge.MailMergeReportDefinition)
+        Dim terms As New TermDisqualifications From {New TermDisqualification}
+        Dim trainings As New TrainingScheduledItems From {New TrainingScheduledItem}
+        Dim blank As String = ""
+        Dim day As Date = Today
+        For Each letter As VendorLetterTypeEnum In [Enum].GetValues(GetType(VendorLetterTypeEnum)).Cast(Of VendorLetterTypeEnum)().Distinct().Where(Function(l) l <> VendorLetterTypeEnum.vltComplianceBuyMeeting)
+            Dim generator As New WIC.Windows.Vendor.LetterMailMergeGenerator(infos, definitions, terms, trainings, New StampReplacementItem, New MonitoringVisit, New StampIssuance, blank, day, blank)
+            generator.chkAllOwners = True
+            generator.chkPhysical = True
+            generator.MainLoop(letter)
+        Next
+
+        Dim letters = definitions.Where(Function(d) d.DataSource.Count > 0 AndAlso Not String.IsNullOrEmpty(CType(d.DataSource(0), VendorLetterItem).TemplateFileName)).ToList()
+        For Each definition In letters
+            Dim template As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Templates", CType(definition.DataSource(0), VendorLetterItem).TemplateFileName))
+            For Each mark As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(template, "«(\w+)»")
+                Assert.Contains(definition.FieldMappings.Cast(Of WIC.MailMerge.MailMergeFieldMapping)(), Function(m) m.MailMergeField = mark.Groups(1).Value)
+            Next
+        Next
+        Assert.True(letters.Count > 25)
+    End Sub
+
 End Class
