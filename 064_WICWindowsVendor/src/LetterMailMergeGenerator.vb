@@ -41,7 +41,7 @@ Public Class LetterMailMergeGenerator
 
 
     Public VendorLetterCount As Integer
-    Private mDenialReasons As New DenialReasons
+    Public mDenialReasons As New DenialReasons
     Public mReturnedComplianceBuy As New ReturnedComplianceBuy
     Private mFoodCheckBundle As New ReturnedCheckBundle
     ' is public

@@ -887,6 +887,7 @@ Public Class frmSendLetters
         letterGeneration.chkMailing = chkMailing.Checked
         letterGeneration.chkPhysical = chkPhysical.Checked
         letterGeneration.mReturnedComplianceBuy = mReturnedComplianceBuy
+        letterGeneration.mDenialReasons = mDenialReasons
         letterGeneration.MainLoop(VendorLetterType)
 
         ' mReportDefinitions is replaced only when at least one letter and one definition were

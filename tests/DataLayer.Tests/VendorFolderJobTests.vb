@@ -370,4 +370,20 @@ Public Class VendorFolderJobTests
         Assert.True(letters.Count > 25)
     End Sub
 
+    ''' <summary>Issue 102: the Vendor Denial letter (frmSendLetters, as frmDenyVendor opens it for All Owners at the Physical
+    ''' address) carries the denial reasons it was given.</summary>
+    <Fact>
+    Public Sub AVendorDenialLetterCarriesItsReasons()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("104"), GetType(VendorInfo)), VendorInfo)
+        Dim letter As New WIC.Windows.Vendor.frmSendLetters(Nothing, info, VendorLetterTypeEnum.VendorDenial)
+        letter.DenialReasons = New DenialReasons From {New DenialReason With {.Reason = "Incomplete application"}, New DenialReason With {.Reason = "Failed price limits"}}
+        CType(letter.Controls.Find("chkAllOwners", True)(0), Windows.Forms.CheckBox).Checked = True
+        CType(letter.Controls.Find("chkPhysical", True)(0), Windows.Forms.CheckBox).Checked = True
+
+        letter.GetMailMergeFieldValues()
+
+        Assert.Equal("Failed price limits", CType(letter.ReportDefinition.DataSource(0), VendorLetterItem).DeniedReason2)
+    End Sub
+
 End Class
