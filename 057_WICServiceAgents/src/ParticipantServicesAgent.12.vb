@@ -63,6 +63,67 @@ Partial Public Class ParticipantServicesAgent
             Return _Manager.SurveyItemIsInUse(pStateUseCodeID, pStateUseCaptionID, pLocalUseCodeID, pLocalUseCaptionID)
         End If
     End Function
+
+    ''' <summary>The survey's questions and answers (062 frmManageSurveyQuestions), online those of the central database.</summary>
+    Public Function GetStateUseCaptions() As StateUseCaptions
+        Dim _Captions As New StateUseCaptions
+        If Not IsOnLine Then Return New ParticipantManager().GetStateUseCaptions()
+        Call New DRALENIA.BPDS.DataAccess.Translator().ReadXMLResponse(ServiceInstance.ParticipantServices.GetStateUseCaptions(), _Captions)
+        Return _Captions
+    End Function
+
+    Public Function GetAllStateUseCodes() As StateUseCodes
+        Dim _Codes As New StateUseCodes
+        If Not IsOnLine Then Return New ParticipantManager().GetAllStateUseCodes()
+        Call New DRALENIA.BPDS.DataAccess.Translator().ReadXMLResponse(ServiceInstance.ParticipantServices.GetAllStateUseCodes(), _Codes)
+        Return _Codes
+    End Function
+
+    Public Function GetLocalUseCaptions(ByVal agencyId As String) As LocalUseCaptions
+        Dim _Captions As New LocalUseCaptions
+        If Not IsOnLine Then Return New ParticipantManager().GetLocalUseCaptions(agencyId)
+        Call New DRALENIA.BPDS.DataAccess.Translator().ReadXMLResponse(ServiceInstance.ParticipantServices.GetLocalUseCaptions(agencyId), _Captions)
+        Return _Captions
+    End Function
+
+    Public Function GetLocalUseCodes(ByVal captionId As String) As LocalUseCodes
+        Dim _Codes As New LocalUseCodes
+        If Not IsOnLine Then Return New ParticipantManager().GetLocalUseCodes(captionId)
+        Call New DRALENIA.BPDS.DataAccess.Translator().ReadXMLResponse(ServiceInstance.ParticipantServices.GetLocalUseCodes(captionId), _Codes)
+        Return _Codes
+    End Function
+
+    Public Sub SaveStateUseCaption(ByVal stateUseCaption As StateUseCaption)
+        If IsOnLine Then
+            ObjectTranslator.CheckForException(ServiceInstance.ParticipantServices.SaveStateUseCaption(ObjectTranslator.toXML(stateUseCaption)))
+        Else
+            Call New ParticipantManager().SaveStateUseCaption(stateUseCaption)
+        End If
+    End Sub
+
+    Public Sub SaveStateUseCode(ByVal stateUseCode As StateUseCode)
+        If IsOnLine Then
+            ObjectTranslator.CheckForException(ServiceInstance.ParticipantServices.SaveStateUseCode(ObjectTranslator.toXML(stateUseCode)))
+        Else
+            Call New ParticipantManager().SaveStateUseCode(stateUseCode)
+        End If
+    End Sub
+
+    Public Sub SaveLocalUseCaption(ByVal localUseCaption As LocalUseCaption)
+        If IsOnLine Then
+            ObjectTranslator.CheckForException(ServiceInstance.ParticipantServices.SaveLocalUseCaption(ObjectTranslator.toXML(localUseCaption)))
+        Else
+            Call New ParticipantManager().SaveLocalUseCaption(localUseCaption)
+        End If
+    End Sub
+
+    Public Sub SaveLocalUseCode(ByVal localUseCode As LocalUseCode)
+        If IsOnLine Then
+            ObjectTranslator.CheckForException(ServiceInstance.ParticipantServices.SaveLocalUseCode(ObjectTranslator.toXML(localUseCode)))
+        Else
+            Call New ParticipantManager().SaveLocalUseCode(localUseCode)
+        End If
+    End Sub
 #End Region
 
 #Region "Batches - Issuance - Certifications"

@@ -38,7 +38,7 @@ Public Class frmManageSurveyQuestions
     End Property
 
     Private Sub LoadQuestions()
-        Dim manager As New ParticipantManager
+        Dim manager As ServiceAgents.ParticipantServicesAgent = ServiceAgents.Instance.ParticipantServicesAgent
         If IsStateQuestions Then
             mQuestions = manager.GetStateUseCaptions()
         Else
@@ -59,7 +59,7 @@ Public Class frmManageSurveyQuestions
     Private Sub ShowQuestion(ByVal question As UseCaption, ByVal access As AccessVerb)
         Using frm As New frmManageSurveyQuestion(Me.FeatureType, access, Me.Icon, mQuestions, question)
             If frm.ShowDialog(Me) = DialogResult.OK Then
-                Dim manager As New ParticipantManager
+                Dim manager As ServiceAgents.ParticipantServicesAgent = ServiceAgents.Instance.ParticipantServicesAgent
                 If IsStateQuestions Then
                     manager.SaveStateUseCaption(CType(question, StateUseCaption))
                 Else
@@ -80,7 +80,7 @@ Public Class frmManageSurveyQuestions
     Private Sub LoadAnswers()
         lvwAnswers.Items.Clear()
         If SelectedQuestion Is Nothing Then Return
-        Dim manager As New ParticipantManager
+        Dim manager As ServiceAgents.ParticipantServicesAgent = ServiceAgents.Instance.ParticipantServicesAgent
         mAnswers = If(IsStateQuestions, CType(manager.GetAllStateUseCodes(), BusinessObjectCollection), manager.GetLocalUseCodes(CStr(SelectedQuestion.CaptionId)))
         For Each answer As UseCode In mAnswers
             If answer.CaptionId <> SelectedQuestion.CaptionId Then Continue For
@@ -95,7 +95,7 @@ Public Class frmManageSurveyQuestions
     Private Sub ShowAnswer(ByVal answer As UseCode, ByVal access As AccessVerb)
         Using frm As New frmManageSurveyAnswer(Me.FeatureType, access, Me.Icon, SelectedQuestion.DescriptionAndCaptionID, mAnswers, answer)
             If frm.ShowDialog(Me) = DialogResult.OK Then
-                Dim manager As New ParticipantManager
+                Dim manager As ServiceAgents.ParticipantServicesAgent = ServiceAgents.Instance.ParticipantServicesAgent
                 If IsStateQuestions Then
                     manager.SaveStateUseCode(CType(answer, StateUseCode))
                 Else

@@ -156,9 +156,9 @@ Public Class RefUtilStateJobTests
         ' Issue 94: Maintain Question/Answers, a question selected, Add Answer: "Yes, daily", Active, OK (frmManageSurveyAnswer).
         WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
         Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
-        ' The window reads and saves through the participant manager, on the workstation's database.
-        Dim local = mServices.Sql.NewHelper()
-        local.ExecuteNonQuery("INSERT INTO STATEUSECAPTION (CAPTIONID, DESCRIPTION, ORDINALPOSITION, INUSE, REQUIRED) VALUES (941, 'Do you garden?', 0, 'N', 'NVR')")
+        ' Issue 101: online the window reads and saves through the web services, on the central database.
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO STATEUSECAPTION (CAPTIONID, DESCRIPTION, ORDINALPOSITION, INUSE, REQUIRED) VALUES (941, 'Do you garden?', 0, 'N', 'NVR')")
         Using questions As New WIC.Windows.Participant.frmManageSurveyQuestions(WIC.Security.FeatureTypeEnum.MaintainQuestionAnswers, WIC.Security.AccessVerb.View),
               user As New Timer With {.Interval = 300}
             questions.Show()
@@ -174,7 +174,9 @@ Public Class RefUtilStateJobTests
             user.Start()
             CType(questions.Controls.Find("btnAddAnswer", True).Single(), Button).PerformClick()
         End Using
-        Assert.Equal("Yes, daily Y 1", local.ExecuteScalar("SELECT DESCRIPTION || ' ' || INUSE || ' ' || SortValue FROM STATEUSECODE WHERE CAPTIONID = 941"))
+        Assert.Equal("Yes, daily Y 1", central.ExecuteScalar("SELECT DESCRIPTION || ' ' || INUSE || ' ' || SortValue FROM STATEUSECODE WHERE CAPTIONID = 941"))
+        ' An online clinic's login brings the survey tables changed since its last update (REFERENCETABLECATALOG).
+        Assert.Contains("<DESCRIPTION>Yes, daily</DESCRIPTION>", WIC.LocalCache.ServiceInstance.SystemServices().GetLocalRefData(Today.AddDays(-1)))
     End Sub
 
 End Class
