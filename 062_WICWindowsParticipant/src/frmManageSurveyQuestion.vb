@@ -413,7 +413,6 @@ Public Class frmManageSurveyQuestion
 
             Me.Verify()
             If (Me.HasChanges()) Then
-                Me.DialogResult = DialogResult.OK
                 If (Me.Question IsNot Nothing) Then
                     Me.Question.WicStatus = WicStatus
                     Me.Question.Description = QuestionDescription
@@ -423,6 +422,8 @@ Public Class frmManageSurveyQuestion
                     Me.Question.Ordinalposition = If(Me.Question.IsInUse, Me.OrdinalPosition, 0)
                     Me.Question.DateReset = DateReset
                 End If
+                ' Set after the question takes its values: under Mono it raises FormClosing at once.
+                Me.DialogResult = DialogResult.OK
             Else
                 ' Abort tells the caller OK was pressed with nothing changed.
                 Me.DialogResult = DialogResult.Abort
