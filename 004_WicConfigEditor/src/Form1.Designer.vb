@@ -159,7 +159,7 @@ Partial Class Form1
         Me.btnLocalDataPath.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnLocalDataPath.Location = New System.Drawing.Point(432, 154)
         Me.btnLocalDataPath.Name = "btnLocalDataPath"
-        Me.btnLocalDataPath.Size = New System.Drawing.Size(24, 20)
+        Me.btnLocalDataPath.Size = New System.Drawing.Size(24, 23)
         Me.btnLocalDataPath.TabIndex = 6
         Me.btnLocalDataPath.Text = "..."
         '

@@ -107,7 +107,7 @@ Partial Class frmDirectShipmentItemRedemption
         '
         Me.lblIssueDateTo.Location = New System.Drawing.Point(153, 25)
         Me.lblIssueDateTo.Name = "lblIssueDateTo"
-        Me.lblIssueDateTo.Size = New System.Drawing.Size(30, 13)
+        Me.lblIssueDateTo.Size = New System.Drawing.Size(30, 14)
         Me.lblIssueDateTo.TabIndex = 3
         Me.lblIssueDateTo.Tag = "Issue To Date"
         Me.lblIssueDateTo.Text = "To"
@@ -131,7 +131,7 @@ Partial Class frmDirectShipmentItemRedemption
         '
         Me.lblIssueDateFrom.Location = New System.Drawing.Point(5, 25)
         Me.lblIssueDateFrom.Name = "lblIssueDateFrom"
-        Me.lblIssueDateFrom.Size = New System.Drawing.Size(40, 13)
+        Me.lblIssueDateFrom.Size = New System.Drawing.Size(40, 14)
         Me.lblIssueDateFrom.TabIndex = 2
         Me.lblIssueDateFrom.Tag = "Issue From Date"
         Me.lblIssueDateFrom.Text = "From"
@@ -311,7 +311,7 @@ Partial Class frmDirectShipmentItemRedemption
         '
         Me.lblPaidDateTo.Location = New System.Drawing.Point(153, 25)
         Me.lblPaidDateTo.Name = "lblPaidDateTo"
-        Me.lblPaidDateTo.Size = New System.Drawing.Size(30, 13)
+        Me.lblPaidDateTo.Size = New System.Drawing.Size(30, 14)
         Me.lblPaidDateTo.TabIndex = 3
         Me.lblPaidDateTo.Tag = "Paid To Date"
         Me.lblPaidDateTo.Text = "To"
@@ -335,7 +335,7 @@ Partial Class frmDirectShipmentItemRedemption
         '
         Me.lblPaidDateFrom.Location = New System.Drawing.Point(5, 25)
         Me.lblPaidDateFrom.Name = "lblPaidDateFrom"
-        Me.lblPaidDateFrom.Size = New System.Drawing.Size(40, 13)
+        Me.lblPaidDateFrom.Size = New System.Drawing.Size(40, 14)
         Me.lblPaidDateFrom.TabIndex = 2
         Me.lblPaidDateFrom.Tag = "Paid From Date"
         Me.lblPaidDateFrom.Text = "From"

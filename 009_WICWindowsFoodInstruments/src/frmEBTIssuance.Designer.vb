@@ -430,7 +430,7 @@ Partial Class frmEBTIssuance
         '
         Me.btnRedeem.Location = New System.Drawing.Point(115, 39)
         Me.btnRedeem.Name = "btnRedeem"
-        Me.btnRedeem.Size = New System.Drawing.Size(55, 20)
+        Me.btnRedeem.Size = New System.Drawing.Size(55, 23)
         Me.btnRedeem.TabIndex = 16
         Me.btnRedeem.Text = "Redeem"
         Me.btnRedeem.UseVisualStyleBackColor = True

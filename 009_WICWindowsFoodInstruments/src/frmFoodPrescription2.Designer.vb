@@ -221,7 +221,7 @@ Partial Class frmFoodPrescription2
         Me.lblMaximumValue.ForeColor = System.Drawing.SystemColors.Highlight
         Me.lblMaximumValue.Location = New System.Drawing.Point(80, 24)
         Me.lblMaximumValue.Name = "lblMaximumValue"
-        Me.lblMaximumValue.Size = New System.Drawing.Size(40, 12)
+        Me.lblMaximumValue.Size = New System.Drawing.Size(40, 14)
         Me.lblMaximumValue.TabIndex = 15
         Me.lblMaximumValue.Text = "0"
         Me.lblMaximumValue.TextAlign = System.Drawing.ContentAlignment.TopRight

@@ -107,7 +107,7 @@ Partial Class frmFoodPrescriptionEditItem
         '
         Me.Label1.Location = New System.Drawing.Point(17, 53)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(85, 13)
+        Me.Label1.Size = New System.Drawing.Size(85, 14)
         Me.Label1.TabIndex = 19
         Me.Label1.Text = "Reason(s)"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -125,7 +125,7 @@ Partial Class frmFoodPrescriptionEditItem
         '
         Me.Label2.Location = New System.Drawing.Point(3, 120)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(99, 13)
+        Me.Label2.Size = New System.Drawing.Size(99, 14)
         Me.Label2.TabIndex = 17
         Me.Label2.Text = "Physician's Name"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -161,7 +161,7 @@ Partial Class frmFoodPrescriptionEditItem
         '
         Me.lblSpecialStartDate.Location = New System.Drawing.Point(46, 24)
         Me.lblSpecialStartDate.Name = "lblSpecialStartDate"
-        Me.lblSpecialStartDate.Size = New System.Drawing.Size(56, 13)
+        Me.lblSpecialStartDate.Size = New System.Drawing.Size(56, 14)
         Me.lblSpecialStartDate.TabIndex = 0
         Me.lblSpecialStartDate.Text = "Start Date"
         Me.lblSpecialStartDate.TextAlign = System.Drawing.ContentAlignment.MiddleRight

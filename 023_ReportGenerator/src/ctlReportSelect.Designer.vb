@@ -87,7 +87,7 @@ Partial Class ctlReportSelect
         Me.lblHeading.ForeColor = System.Drawing.Color.Lime
         Me.lblHeading.Location = New System.Drawing.Point(8, 12)
         Me.lblHeading.Name = "lblHeading"
-        Me.lblHeading.Size = New System.Drawing.Size(456, 12)
+        Me.lblHeading.Size = New System.Drawing.Size(456, 14)
         Me.lblHeading.TabIndex = 20
         Me.lblHeading.Text = "R E P O R T   S E L E C T I O N"
         Me.lblHeading.TextAlign = System.Drawing.ContentAlignment.MiddleCenter

@@ -254,7 +254,7 @@ Partial Class frmBatchIssueResolution
         '
         Me.btnSaveErrors.Location = New System.Drawing.Point(6, 99)
         Me.btnSaveErrors.Name = "btnSaveErrors"
-        Me.btnSaveErrors.Size = New System.Drawing.Size(75, 19)
+        Me.btnSaveErrors.Size = New System.Drawing.Size(75, 23)
         Me.btnSaveErrors.TabIndex = 24
         Me.btnSaveErrors.TabStop = False
         Me.btnSaveErrors.Text = "Save Errors"

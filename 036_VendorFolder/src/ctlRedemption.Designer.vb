@@ -129,7 +129,7 @@ Partial Class ctlRedemption
         '
         Me.lblYear.Location = New System.Drawing.Point(16, 15)
         Me.lblYear.Name = "lblYear"
-        Me.lblYear.Size = New System.Drawing.Size(105, 13)
+        Me.lblYear.Size = New System.Drawing.Size(105, 14)
         Me.lblYear.TabIndex = 2
         Me.lblYear.Text = "Federal Fiscal Year"
         '

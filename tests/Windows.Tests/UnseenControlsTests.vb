@@ -83,4 +83,20 @@ Public Class UnseenControlsTests
         End Using
     End Sub
 
+    ''' <summary>Issue 100: the appointment confirmation's, the block reschedule's, View Appointments for Date's and the direct
+    ''' shipment redemption's captions each hold a line of their font (Mono draws no line taller than its label: at 12 and 13
+    ''' pixels high none showed).</summary>
+    <Fact>
+    Public Sub TheAppointmentAndRedemptionCaptionsHoldALineOfTheirText()
+        For Each window As Form In {New WIC.Windows.Calendar.frmConfirmAppointment(), New WIC.Windows.Calendar.frmRescheduleBlockOfAppointments(), New WIC.Windows.Calendar.frmViewAppointments(), New WIC.Windows.FoodInstruments.frmDirectShipmentItemRedemption()}
+            Dim controls As New Stack(Of Control)(window.Controls.Cast(Of Control)())
+            Do While controls.Count > 0
+                Dim c = controls.Pop()
+                For Each child As Control In c.Controls : controls.Push(child) : Next
+                If TypeOf c Is Label AndAlso Not c.AutoSize AndAlso c.Text <> "" Then Assert.True(c.Height > c.Font.Height, c.Name)
+            Loop
+            window.Dispose()
+        Next
+    End Sub
+
 End Class

@@ -138,7 +138,7 @@ Partial Class frmGenerateClassRoster
         '
         Me.lblClinic.Location = New System.Drawing.Point(236, 12)
         Me.lblClinic.Name = "lblClinic"
-        Me.lblClinic.Size = New System.Drawing.Size(36, 12)
+        Me.lblClinic.Size = New System.Drawing.Size(36, 14)
         Me.lblClinic.TabIndex = 3
         Me.lblClinic.Text = "Clinic"
         Me.lblClinic.TextAlign = System.Drawing.ContentAlignment.MiddleRight

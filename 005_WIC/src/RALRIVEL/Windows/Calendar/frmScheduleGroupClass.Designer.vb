@@ -276,7 +276,7 @@ Partial Class frmScheduleGroupClass
         Me.lblIssuanceFrequencyText.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblIssuanceFrequencyText.Location = New System.Drawing.Point(40, 88)
         Me.lblIssuanceFrequencyText.Name = "lblIssuanceFrequencyText"
-        Me.lblIssuanceFrequencyText.Size = New System.Drawing.Size(112, 12)
+        Me.lblIssuanceFrequencyText.Size = New System.Drawing.Size(112, 14)
         Me.lblIssuanceFrequencyText.TabIndex = 2
         Me.lblIssuanceFrequencyText.Text = "Issuance Frequency"
         Me.lblIssuanceFrequencyText.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -119,7 +119,7 @@ Namespace WIC.Windows.Calendar
             '
             Me.lblApptTypeText.Location = New System.Drawing.Point(0, 38)
             Me.lblApptTypeText.Name = "lblApptTypeText"
-            Me.lblApptTypeText.Size = New System.Drawing.Size(108, 13)
+            Me.lblApptTypeText.Size = New System.Drawing.Size(108, 14)
             Me.lblApptTypeText.TabIndex = 70
             Me.lblApptTypeText.Text = "Appointment Type"
             Me.lblApptTypeText.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -128,7 +128,7 @@ Namespace WIC.Windows.Calendar
             '
             Me.lblParticipantText.Location = New System.Drawing.Point(44, 8)
             Me.lblParticipantText.Name = "lblParticipantText"
-            Me.lblParticipantText.Size = New System.Drawing.Size(64, 13)
+            Me.lblParticipantText.Size = New System.Drawing.Size(64, 14)
             Me.lblParticipantText.TabIndex = 69
             Me.lblParticipantText.Text = "Participant"
             Me.lblParticipantText.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -220,7 +220,7 @@ Namespace WIC.Windows.Calendar
             '
             Me.lblFromClinicText.Location = New System.Drawing.Point(28, 26)
             Me.lblFromClinicText.Name = "lblFromClinicText"
-            Me.lblFromClinicText.Size = New System.Drawing.Size(80, 13)
+            Me.lblFromClinicText.Size = New System.Drawing.Size(80, 14)
             Me.lblFromClinicText.TabIndex = 109
             Me.lblFromClinicText.Text = "Clinic"
             Me.lblFromClinicText.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -357,7 +357,7 @@ Namespace WIC.Windows.Calendar
             '
             Me.lblToClinicText.Location = New System.Drawing.Point(28, 10)
             Me.lblToClinicText.Name = "lblToClinicText"
-            Me.lblToClinicText.Size = New System.Drawing.Size(80, 13)
+            Me.lblToClinicText.Size = New System.Drawing.Size(80, 14)
             Me.lblToClinicText.TabIndex = 82
             Me.lblToClinicText.Text = "Clinic"
             Me.lblToClinicText.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -130,7 +130,7 @@ Partial Class frmRescheduleBlockOfAppointments
         '
         Me.lblToTime.Location = New System.Drawing.Point(184, 84)
         Me.lblToTime.Name = "lblToTime"
-        Me.lblToTime.Size = New System.Drawing.Size(24, 12)
+        Me.lblToTime.Size = New System.Drawing.Size(24, 14)
         Me.lblToTime.TabIndex = 6
         Me.lblToTime.Text = "To"
         Me.lblToTime.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -148,7 +148,7 @@ Partial Class frmRescheduleBlockOfAppointments
         '
         Me.lblFromTime.Location = New System.Drawing.Point(8, 84)
         Me.lblFromTime.Name = "lblFromTime"
-        Me.lblFromTime.Size = New System.Drawing.Size(80, 12)
+        Me.lblFromTime.Size = New System.Drawing.Size(80, 14)
         Me.lblFromTime.TabIndex = 4
         Me.lblFromTime.Text = "From Time"
         Me.lblFromTime.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -166,7 +166,7 @@ Partial Class frmRescheduleBlockOfAppointments
         '
         Me.lblFromClinic.Location = New System.Drawing.Point(8, 20)
         Me.lblFromClinic.Name = "lblFromClinic"
-        Me.lblFromClinic.Size = New System.Drawing.Size(80, 12)
+        Me.lblFromClinic.Size = New System.Drawing.Size(80, 14)
         Me.lblFromClinic.TabIndex = 0
         Me.lblFromClinic.Text = "Clinic"
         Me.lblFromClinic.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -270,7 +270,7 @@ Partial Class frmRescheduleBlockOfAppointments
         '
         Me.lblToClinic.Location = New System.Drawing.Point(8, 20)
         Me.lblToClinic.Name = "lblToClinic"
-        Me.lblToClinic.Size = New System.Drawing.Size(80, 12)
+        Me.lblToClinic.Size = New System.Drawing.Size(80, 14)
         Me.lblToClinic.TabIndex = 0
         Me.lblToClinic.Text = "Clinic"
         Me.lblToClinic.TextAlign = System.Drawing.ContentAlignment.MiddleRight

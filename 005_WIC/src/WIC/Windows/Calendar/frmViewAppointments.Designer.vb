@@ -162,7 +162,7 @@ Partial Class frmViewAppointments
         '
         Me.lblResource.Location = New System.Drawing.Point(4, 56)
         Me.lblResource.Name = "lblResource"
-        Me.lblResource.Size = New System.Drawing.Size(56, 12)
+        Me.lblResource.Size = New System.Drawing.Size(56, 14)
         Me.lblResource.TabIndex = 1
         Me.lblResource.Text = "Resource"
         Me.lblResource.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -171,7 +171,7 @@ Partial Class frmViewAppointments
         '
         Me.lblClinic.Location = New System.Drawing.Point(24, 28)
         Me.lblClinic.Name = "lblClinic"
-        Me.lblClinic.Size = New System.Drawing.Size(36, 12)
+        Me.lblClinic.Size = New System.Drawing.Size(36, 14)
         Me.lblClinic.TabIndex = 0
         Me.lblClinic.Text = "Clinic"
         Me.lblClinic.TextAlign = System.Drawing.ContentAlignment.MiddleRight

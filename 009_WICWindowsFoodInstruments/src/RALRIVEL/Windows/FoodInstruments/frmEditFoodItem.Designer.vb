@@ -100,7 +100,7 @@ Partial Class frmEditFoodItem
         '
         Me.lblSpecialStartDate.Location = New System.Drawing.Point(16, 28)
         Me.lblSpecialStartDate.Name = "lblSpecialStartDate"
-        Me.lblSpecialStartDate.Size = New System.Drawing.Size(56, 12)
+        Me.lblSpecialStartDate.Size = New System.Drawing.Size(56, 14)
         Me.lblSpecialStartDate.TabIndex = 0
         Me.lblSpecialStartDate.Text = "Start Date"
         Me.lblSpecialStartDate.TextAlign = System.Drawing.ContentAlignment.MiddleRight
