@@ -69,7 +69,7 @@ Partial Class ctlGeographicAreaWizardStep2
 		Me.lblSelectedArea.ForeColor = System.Drawing.SystemColors.Highlight
 		Me.lblSelectedArea.Location = New System.Drawing.Point(632, 29)
 		Me.lblSelectedArea.Name = "lblSelectedArea"
-		Me.lblSelectedArea.Size = New System.Drawing.Size(343, 14)
+		Me.lblSelectedArea.Size = New System.Drawing.Size(343, 13)
 		Me.lblSelectedArea.TabIndex = 123
 		Me.lblSelectedArea.Text = "NORTH CENTRAL"
 		'
