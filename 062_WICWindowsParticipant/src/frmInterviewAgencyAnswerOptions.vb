@@ -121,14 +121,15 @@ Public Class frmInterviewAgencyAnswerOptions
     End Sub
 
     ''' <summary>
-    ''' The OK button's DialogResult is OK, so the form closes after this handler. Resetting it to
-    ''' None on any failure keeps the dialog open with the entries intact.
+    ''' Only a verified answer sets OK, which closes the dialog; btnOK has no DialogResult of its own (Mono
+    ''' closed the dialog as the button set it, before the reset to None), so a failure keeps the entries.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Try
             Verify()
             ' Verify runs before the save, and nothing is saved when HasChanges is False.
             If HasChanges() Then Options.SaveChanges()
+            DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             DialogResult = System.Windows.Forms.DialogResult.None

@@ -84,7 +84,6 @@ Public Class frmInterviewAgencyContactCopyAnswer
             ' If nothing valid is selected, then return an empty answer.
             If ((Me.lbAnswers.SelectedIndex = -1) OrElse (Me.mPreviousAnswers Is Nothing) OrElse (Me.lbAnswers.SelectedIndex >= Me.mPreviousAnswers.Count)) Then
                 Me.mSelectedAnswer = String.Empty
-                Exit Sub
             Else
                 ' Return the selected answer.
                 mSelectedAnswer = String.Empty & mPreviousAnswers.Item(Me.lbAnswers.SelectedIndex)
@@ -96,10 +95,11 @@ Public Class frmInterviewAgencyContactCopyAnswer
                 mSelectedAnswer = mSelectedAnswer.Replace(ControlChars.Lf, ControlChars.Cr)
                 mSelectedAnswer = mSelectedAnswer.Replace(ControlChars.Cr, ControlChars.CrLf)
             End If
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
-            ' btnOK closes the form with OK by default, so clearing the result keeps the dialog
-            ' open after a failure.
+            ' Only the answer taken sets OK (btnOK has no DialogResult of its own), so a failure keeps the
+            ' dialog open.
             Me.DialogResult = System.Windows.Forms.DialogResult.None
         End Try
     End Sub

@@ -91,7 +91,6 @@ Partial Class frmInterviewAgencyQuestionWizard1
         Me.btnNext.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
-        Me.btnNext.DialogResult = System.Windows.Forms.DialogResult.Yes
         Me.btnNext.Location = New System.Drawing.Point(663, 3)
         Me.btnNext.Name = "btnNext"
         Me.btnNext.Size = New System.Drawing.Size(74, 23)

@@ -130,11 +130,11 @@ Public Class frmInterviewAgencyQuestionWizard1
             If HasChanges() Then
                 Options.SaveData()
             End If
+            Me.DialogResult = System.Windows.Forms.DialogResult.Yes
 
         Catch exp As Exception
-            ' Next carries DialogResult.Yes from the designer, so the form would close after
-            ' the click. Resetting it to None keeps the wizard open when verifying or saving
-            ' fails.
+            ' Only a verified page sets Yes, which shows page 2; btnNext has no DialogResult of its own (Mono
+            ' closed the wizard as the button set it), so the wizard stays open when verifying or saving fails.
             Me.DialogResult = System.Windows.Forms.DialogResult.None
             HandleException(exp, Text)
         End Try

@@ -548,9 +548,10 @@ Public Class frmInterviewAgencyQuestionWizard2
             If (Me.HasChanges()) Then
                 Me.SaveChanges()
             End If
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
-            ' Prevent the dialog from closing
+            ' Only a saved question sets OK (btnOK has no DialogResult of its own); the dialog stays open
             Me.DialogResult = System.Windows.Forms.DialogResult.None
             Me.HandleException(ex, Me.Text)
         End Try

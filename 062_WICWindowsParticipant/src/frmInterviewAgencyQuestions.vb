@@ -819,9 +819,9 @@ Public Class frmInterviewAgencyQuestions
     End Sub
 
     ''' <summary>
-    ''' btnOK carries DialogResult.OK, so the form closes unless VerifyQuestions or the Catch sets
-    ''' None. The snapshot is saved before the package is committed. With no changes, the form
-    ''' closes with OK and nothing is saved.
+    ''' Only verified questions set OK, which closes the form; btnOK has no DialogResult of its own (Mono
+    ''' closed the form as the button set it, before VerifyQuestions or the Catch set None). The snapshot
+    ''' is saved before the package is committed. With no changes, the form closes with OK and nothing is saved.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         Try
@@ -832,10 +832,12 @@ Public Class frmInterviewAgencyQuestions
             SearchResults.dgvResults.SuspendPaint()
             ' Once set, later searches, deletes and edits re-mark flagged rows without prompting.
             mHighlightRows = True
-            If VerifyQuestions() AndAlso HasChanges() Then
+            Dim verified As Boolean = VerifyQuestions()
+            If verified AndAlso HasChanges() Then
                 SaveEditPoint()
                 SaveChanges()
             End If
+            If verified Then DialogResult = DialogResult.OK
 
         Catch ex As Exception
             ' None keeps the dialog open after an error.

@@ -244,10 +244,11 @@ Public Class frmInterviewAgencyTargettingQuestions
             If Me.HasChanges Then
                 SaveData()
             End If
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             HandleException(ex, Me.Text)
-            ' btnOK has DialogResult OK, so without this reset the dialog would close even though
-            ' an error occurred.
+            ' Only a saved grid sets OK (btnOK has no DialogResult of its own), so the dialog stays open
+            ' after an error.
             Me.DialogResult = System.Windows.Forms.DialogResult.None
         End Try
     End Sub

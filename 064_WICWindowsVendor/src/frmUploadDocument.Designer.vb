@@ -76,7 +76,6 @@ Partial Class frmUploadDocument
         '
         'btnOK
         '
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnOK.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnOK.Image = Nothing

@@ -253,8 +253,8 @@ Partial Public Class frmUploadDocument
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
-            ' btnOK's designer DialogResult would close the form on its own. Resetting it to None
-            ' keeps the dialog open after a failed Verify.
+            ' Only a verified document sets OK (btnOK has no DialogResult of its own: Mono closed the
+            ' form as the button set one), so the dialog stays open after a failed Verify.
             Me.DialogResult = System.Windows.Forms.DialogResult.None
             MyBase.HandleException(ex, Me.Text)
         Finally

@@ -63,7 +63,6 @@ Namespace Global.WIC.Windows.Vendor
         '
         'btnCancel
         '
-        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnCancel.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnCancel.Location = New System.Drawing.Point(187, 289)
         Me.btnCancel.Name = "btnCancel"

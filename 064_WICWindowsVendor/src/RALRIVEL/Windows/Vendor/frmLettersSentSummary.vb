@@ -35,6 +35,8 @@ Public Class frmLettersSentSummary
         'This call is required by the Windows Form Designer.
         InitializeComponent()
         'Add any initialization after the InitializeComponent() call.
+        ' The click sets the result: the Cancel that CancelButton gives btnCancel closed the form under Mono before it.
+        btnCancel.DialogResult = System.Windows.Forms.DialogResult.None
         Me.Icon = CType(FormIcon?.Clone(), System.Drawing.Icon)
         Me.Text = FormText
         ' Concatenating with "" shows an empty label instead of failing when no text is passed.
@@ -100,8 +102,8 @@ Public Class frmLettersSentSummary
                     Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                     Me.Close()
                 Else
-                    ' The button's DialogResult is OK, which would close the modal form; None
-                    ' keeps it open.
+                    ' None keeps the form open (the button has no DialogResult of its own: Mono closed the
+                    ' modal form as the button set one).
                     Me.DialogResult = System.Windows.Forms.DialogResult.None
                 End If
             Else

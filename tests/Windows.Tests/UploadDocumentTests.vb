@@ -1,0 +1,34 @@
+Imports System.Windows.Forms
+
+''' <summary>Issue 99: Upload Document (064 frmUploadDocument), OK with a path to no file: the message, and the dialog stays
+''' open with the path typed (Mono closed it as OK's own DialogResult was set, before btnOK_Click's reset to None).</summary>
+Public Class UploadDocumentTests
+
+    <Fact>
+    Public Sub OkOnAMissingFileSaysSoAndKeepsThePathTyped()
+        Dim told As Integer, kept As String = Nothing
+        Using upload As New WIC.Windows.Vendor.frmUploadDocument(Nothing, "Upload Document", "help", "25000", "", 100000), user As New Timer With {.Interval = 300}
+            Dim path As Control = upload.Controls.Find("txtPath", True)(0)
+            AddHandler upload.Shown, Sub()
+                                         path.Text = "/tmp/no-such-lease.pdf"
+                                         upload.BeginInvoke(New Action(AddressOf CType(upload.Controls.Find("btnOK", True)(0), Button).PerformClick))
+                                     End Sub
+            AddHandler user.Tick, Sub()
+                                      Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name.Contains("MessageBox"))
+                                      If box IsNot Nothing Then
+                                          told += 1
+                                          box.Controls.OfType(Of Button)().First().PerformClick()
+                                      ElseIf told > 0 OrElse Not upload.Visible Then
+                                          If upload.Visible Then kept = path.Text
+                                          user.Stop()
+                                          upload.Close()
+                                      End If
+                                  End Sub
+            user.Start()
+            upload.ShowDialog()
+        End Using
+        Assert.Equal(1, told)
+        Assert.Equal("/tmp/no-such-lease.pdf", kept)
+    End Sub
+
+End Class
