@@ -193,6 +193,12 @@ Public Class frmInterviewAgencyTargettingQuestions
 #End Region
 
 #Region " Overridden Methods "
+    ' A constructor of its own: without one the designer mark has the compiler call InitializeComponent again after
+    ' OnInitialize, and the second set of controls (the one loaded and handled) lay behind the first.
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
     Protected Overrides Sub OnInitialize()
         InitializeComponent()
         MyBase.OnInitialize()
