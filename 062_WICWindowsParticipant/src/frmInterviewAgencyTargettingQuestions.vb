@@ -193,6 +193,12 @@ Public Class frmInterviewAgencyTargettingQuestions
 #End Region
 
 #Region " Overridden Methods "
+    ' A constructor of its own: without one the designer mark has the compiler call InitializeComponent again after
+    ' OnInitialize, and the second set of controls (the one loaded and handled) lay behind the first.
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
     Protected Overrides Sub OnInitialize()
         InitializeComponent()
         MyBase.OnInitialize()
@@ -244,10 +250,11 @@ Public Class frmInterviewAgencyTargettingQuestions
             If Me.HasChanges Then
                 SaveData()
             End If
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             HandleException(ex, Me.Text)
-            ' btnOK has DialogResult OK, so without this reset the dialog would close even though
-            ' an error occurred.
+            ' Only a saved grid sets OK (btnOK has no DialogResult of its own), so the dialog stays open
+            ' after an error.
             Me.DialogResult = System.Windows.Forms.DialogResult.None
         End Try
     End Sub
