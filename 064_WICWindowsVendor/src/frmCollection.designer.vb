@@ -104,7 +104,7 @@ Partial Class frmCollection
         '
         Me.lblDateMonitoring.Location = New System.Drawing.Point(9, 198)
         Me.lblDateMonitoring.Name = "lblDateMonitoring"
-        Me.lblDateMonitoring.Size = New System.Drawing.Size(132, 13)
+        Me.lblDateMonitoring.Size = New System.Drawing.Size(132, 14)
         Me.lblDateMonitoring.TabIndex = 9
         Me.lblDateMonitoring.Text = "Original Monitoring Date"
         Me.lblDateMonitoring.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -113,7 +113,7 @@ Partial Class frmCollection
         '
         Me.lblAmountCollected.Location = New System.Drawing.Point(21, 273)
         Me.lblAmountCollected.Name = "lblAmountCollected"
-        Me.lblAmountCollected.Size = New System.Drawing.Size(120, 13)
+        Me.lblAmountCollected.Size = New System.Drawing.Size(120, 14)
         Me.lblAmountCollected.TabIndex = 11
         Me.lblAmountCollected.Text = "Check Amount"
         Me.lblAmountCollected.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -199,7 +199,7 @@ Partial Class frmCollection
         '
         Me.lblDateonCheck.Location = New System.Drawing.Point(21, 248)
         Me.lblDateonCheck.Name = "lblDateonCheck"
-        Me.lblDateonCheck.Size = New System.Drawing.Size(120, 13)
+        Me.lblDateonCheck.Size = New System.Drawing.Size(120, 14)
         Me.lblDateonCheck.TabIndex = 16
         Me.lblDateonCheck.Text = "Check Date"
         Me.lblDateonCheck.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -221,7 +221,7 @@ Partial Class frmCollection
         '
         Me.lblDateReceived.Location = New System.Drawing.Point(21, 298)
         Me.lblDateReceived.Name = "lblDateReceived"
-        Me.lblDateReceived.Size = New System.Drawing.Size(120, 13)
+        Me.lblDateReceived.Size = New System.Drawing.Size(120, 14)
         Me.lblDateReceived.TabIndex = 18
         Me.lblDateReceived.Text = "Date Check Received"
         Me.lblDateReceived.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -243,7 +243,7 @@ Partial Class frmCollection
         '
         Me.lblCheckNo.Location = New System.Drawing.Point(21, 223)
         Me.lblCheckNo.Name = "lblCheckNo"
-        Me.lblCheckNo.Size = New System.Drawing.Size(120, 13)
+        Me.lblCheckNo.Size = New System.Drawing.Size(120, 14)
         Me.lblCheckNo.TabIndex = 26
         Me.lblCheckNo.Text = "Check Number"
         Me.lblCheckNo.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -95,7 +95,7 @@ Partial Class frmRescission
     '
     Me.lblDateOfRescission.Location = New System.Drawing.Point(4, 184)
     Me.lblDateOfRescission.Name = "lblDateOfRescission"
-    Me.lblDateOfRescission.Size = New System.Drawing.Size(124, 13)
+    Me.lblDateOfRescission.Size = New System.Drawing.Size(124, 14)
     Me.lblDateOfRescission.TabIndex = 9
     Me.lblDateOfRescission.Text = "Date of Rescission"
     Me.lblDateOfRescission.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -104,7 +104,7 @@ Partial Class frmRescission
     '
     Me.lblStaffMember.Location = New System.Drawing.Point(4, 234)
     Me.lblStaffMember.Name = "lblStaffMember"
-    Me.lblStaffMember.Size = New System.Drawing.Size(124, 13)
+    Me.lblStaffMember.Size = New System.Drawing.Size(124, 14)
     Me.lblStaffMember.TabIndex = 10
     Me.lblStaffMember.Text = "Staff Member"
     Me.lblStaffMember.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -113,7 +113,7 @@ Partial Class frmRescission
     '
     Me.lblRescissionAmount.Location = New System.Drawing.Point(4, 209)
     Me.lblRescissionAmount.Name = "lblRescissionAmount"
-    Me.lblRescissionAmount.Size = New System.Drawing.Size(124, 13)
+    Me.lblRescissionAmount.Size = New System.Drawing.Size(124, 14)
     Me.lblRescissionAmount.TabIndex = 11
     Me.lblRescissionAmount.Text = "Rescission Amount"
     Me.lblRescissionAmount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -201,7 +201,7 @@ Partial Class frmRescission
     '
     Me.lblTotalAmountDue.Location = New System.Drawing.Point(231, 137)
     Me.lblTotalAmountDue.Name = "lblTotalAmountDue"
-    Me.lblTotalAmountDue.Size = New System.Drawing.Size(112, 13)
+    Me.lblTotalAmountDue.Size = New System.Drawing.Size(112, 14)
     Me.lblTotalAmountDue.TabIndex = 0
     Me.lblTotalAmountDue.Text = "Total Amount Due"
     Me.lblTotalAmountDue.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -249,7 +249,7 @@ Partial Class frmRescission
     '
     Me.lblNote.Location = New System.Drawing.Point(4, 284)
     Me.lblNote.Name = "lblNote"
-    Me.lblNote.Size = New System.Drawing.Size(124, 13)
+    Me.lblNote.Size = New System.Drawing.Size(124, 14)
     Me.lblNote.TabIndex = 16
     Me.lblNote.Text = "Note"
     Me.lblNote.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -270,7 +270,7 @@ Partial Class frmRescission
     '
     Me.lblRepaymentAmount.Location = New System.Drawing.Point(4, 259)
     Me.lblRepaymentAmount.Name = "lblRepaymentAmount"
-    Me.lblRepaymentAmount.Size = New System.Drawing.Size(124, 13)
+    Me.lblRepaymentAmount.Size = New System.Drawing.Size(124, 14)
     Me.lblRepaymentAmount.TabIndex = 18
     Me.lblRepaymentAmount.Text = "Repayment Amount"
     Me.lblRepaymentAmount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
