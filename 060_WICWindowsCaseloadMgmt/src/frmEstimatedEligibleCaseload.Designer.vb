@@ -115,7 +115,7 @@ Partial Class frmEstimatedEligibleCaseload
         '
         Me.lblClinic.Location = New System.Drawing.Point(10, 16)
         Me.lblClinic.Name = "lblClinic"
-        Me.lblClinic.Size = New System.Drawing.Size(36, 12)
+        Me.lblClinic.Size = New System.Drawing.Size(36, 14)
         Me.lblClinic.TabIndex = 0
         Me.lblClinic.Text = "Clinic"
         Me.lblClinic.TextAlign = System.Drawing.ContentAlignment.MiddleRight
