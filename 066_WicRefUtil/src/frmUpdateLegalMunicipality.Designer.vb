@@ -62,7 +62,7 @@ Partial Class frmUpdateLegalMunicipality
         '
         Me.lblName.Location = New System.Drawing.Point(52, 68)
         Me.lblName.Name = "lblName"
-        Me.lblName.Size = New System.Drawing.Size(68, 12)
+        Me.lblName.Size = New System.Drawing.Size(68, 14)
         Me.lblName.TabIndex = 0
         Me.lblName.Text = "Name"
         Me.lblName.TextAlign = System.Drawing.ContentAlignment.MiddleRight
