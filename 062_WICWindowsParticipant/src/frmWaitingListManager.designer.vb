@@ -142,7 +142,7 @@ Partial Class frmWaitingListManager
         Me.btnRefreshView.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnRefreshView.Location = New System.Drawing.Point(548, 17)
         Me.btnRefreshView.Name = "btnRefreshView"
-        Me.btnRefreshView.Size = New System.Drawing.Size(80, 20)
+        Me.btnRefreshView.Size = New System.Drawing.Size(80, 23)
         Me.btnRefreshView.TabIndex = 6
         Me.btnRefreshView.Text = "Re&fresh View"
         '
