@@ -122,7 +122,7 @@ Namespace Global.WIC.Windows.Vendor
             '
             Me.lblStartDate.Location = New System.Drawing.Point(24, 27)
             Me.lblStartDate.Name = "lblStartDate"
-            Me.lblStartDate.Size = New System.Drawing.Size(56, 13)
+            Me.lblStartDate.Size = New System.Drawing.Size(56, 14)
             Me.lblStartDate.TabIndex = 3
             Me.lblStartDate.Text = "Start Date"
             '
