@@ -99,4 +99,15 @@ Public Class UnseenControlsTests
         Next
     End Sub
 
+    ''' <summary>Issue 105: VendorList Send Form Letters, Custom: the Custom Letter Sent Summary (064 frmLettersSentSummary): its captions and counts each
+    ''' hold a line of their font (Mono draws no line taller than its label: at 13 and 16 pixels high none showed).</summary>
+    <Fact>
+    Public Sub TheLettersSentSummaryCaptionsHoldALineOfTheirText()
+        Using summary As New WIC.Windows.Vendor.frmLettersSentSummary(Nothing, "Summary", "Letter", "Vendors", "2", "0", "0", "2", "0")
+            For Each c As Control In summary.Controls
+                If TypeOf c Is Label AndAlso c.Text <> "" Then Assert.True(c.Height > c.Font.Height, c.Name)
+            Next
+        End Using
+    End Sub
+
 End Class

@@ -79,7 +79,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblRecipientsValue.Name = "lblRecipientsValue"
         Me.lblRecipientsValue.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.HelpProvider1.SetShowHelp(Me.lblRecipientsValue, True)
-        Me.lblRecipientsValue.Size = New System.Drawing.Size(215, 13)
+        Me.lblRecipientsValue.Size = New System.Drawing.Size(215, 14)
         Me.lblRecipientsValue.TabIndex = 5
         Me.lblRecipientsValue.Text = "Label2"
         Me.lblRecipientsValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -92,7 +92,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblLetterValue.Location = New System.Drawing.Point(76, 40)
         Me.lblLetterValue.Name = "lblLetterValue"
         Me.lblLetterValue.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblLetterValue.Size = New System.Drawing.Size(215, 13)
+        Me.lblLetterValue.Size = New System.Drawing.Size(215, 14)
         Me.lblLetterValue.TabIndex = 3
         Me.lblLetterValue.Text = "Label1"
         Me.lblLetterValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -104,7 +104,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblLettersPrinted.Location = New System.Drawing.Point(36, 104)
         Me.lblLettersPrinted.Name = "lblLettersPrinted"
         Me.lblLettersPrinted.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblLettersPrinted.Size = New System.Drawing.Size(117, 13)
+        Me.lblLettersPrinted.Size = New System.Drawing.Size(117, 14)
         Me.lblLettersPrinted.TabIndex = 6
         Me.lblLettersPrinted.Text = "Letters Printed"
         Me.lblLettersPrinted.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -116,7 +116,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblLettersPrintedValue.Location = New System.Drawing.Point(169, 104)
         Me.lblLettersPrintedValue.Name = "lblLettersPrintedValue"
         Me.lblLettersPrintedValue.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblLettersPrintedValue.Size = New System.Drawing.Size(39, 13)
+        Me.lblLettersPrintedValue.Size = New System.Drawing.Size(39, 14)
         Me.lblLettersPrintedValue.TabIndex = 7
         Me.lblLettersPrintedValue.Text = "Label4"
         Me.lblLettersPrintedValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -128,7 +128,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblLabelsPrintedValue.Location = New System.Drawing.Point(169, 132)
         Me.lblLabelsPrintedValue.Name = "lblLabelsPrintedValue"
         Me.lblLabelsPrintedValue.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblLabelsPrintedValue.Size = New System.Drawing.Size(39, 13)
+        Me.lblLabelsPrintedValue.Size = New System.Drawing.Size(39, 14)
         Me.lblLabelsPrintedValue.TabIndex = 9
         Me.lblLabelsPrintedValue.Text = "Label5"
         Me.lblLabelsPrintedValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -140,7 +140,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblEmailsSentValue.Location = New System.Drawing.Point(169, 161)
         Me.lblEmailsSentValue.Name = "lblEmailsSentValue"
         Me.lblEmailsSentValue.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblEmailsSentValue.Size = New System.Drawing.Size(39, 13)
+        Me.lblEmailsSentValue.Size = New System.Drawing.Size(39, 14)
         Me.lblEmailsSentValue.TabIndex = 11
         Me.lblEmailsSentValue.Text = "Label6"
         Me.lblEmailsSentValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -152,7 +152,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblFaxesSentValue.Location = New System.Drawing.Point(169, 190)
         Me.lblFaxesSentValue.Name = "lblFaxesSentValue"
         Me.lblFaxesSentValue.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblFaxesSentValue.Size = New System.Drawing.Size(39, 13)
+        Me.lblFaxesSentValue.Size = New System.Drawing.Size(39, 14)
         Me.lblFaxesSentValue.TabIndex = 13
         Me.lblFaxesSentValue.Text = "Label7"
         Me.lblFaxesSentValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -164,7 +164,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblLabelsPrinted.Location = New System.Drawing.Point(21, 132)
         Me.lblLabelsPrinted.Name = "lblLabelsPrinted"
         Me.lblLabelsPrinted.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblLabelsPrinted.Size = New System.Drawing.Size(131, 13)
+        Me.lblLabelsPrinted.Size = New System.Drawing.Size(131, 14)
         Me.lblLabelsPrinted.TabIndex = 8
         Me.lblLabelsPrinted.Text = "Labels Printed"
         Me.lblLabelsPrinted.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -176,7 +176,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblEmailsSent.Location = New System.Drawing.Point(21, 161)
         Me.lblEmailsSent.Name = "lblEmailsSent"
         Me.lblEmailsSent.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblEmailsSent.Size = New System.Drawing.Size(131, 13)
+        Me.lblEmailsSent.Size = New System.Drawing.Size(131, 14)
         Me.lblEmailsSent.TabIndex = 10
         Me.lblEmailsSent.Text = "E-mails Submitted"
         Me.lblEmailsSent.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -188,7 +188,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblLetter.Location = New System.Drawing.Point(33, 40)
         Me.lblLetter.Name = "lblLetter"
         Me.lblLetter.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblLetter.Size = New System.Drawing.Size(34, 13)
+        Me.lblLetter.Size = New System.Drawing.Size(34, 14)
         Me.lblLetter.TabIndex = 2
         Me.lblLetter.Text = "Letter"
         Me.lblLetter.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -200,7 +200,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblFaxesSent.Location = New System.Drawing.Point(18, 189)
         Me.lblFaxesSent.Name = "lblFaxesSent"
         Me.lblFaxesSent.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblFaxesSent.Size = New System.Drawing.Size(133, 13)
+        Me.lblFaxesSent.Size = New System.Drawing.Size(133, 14)
         Me.lblFaxesSent.TabIndex = 12
         Me.lblFaxesSent.Text = "Faxes Submitted"
         Me.lblFaxesSent.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -212,7 +212,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblEventsRecorded.Location = New System.Drawing.Point(15, 218)
         Me.lblEventsRecorded.Name = "lblEventsRecorded"
         Me.lblEventsRecorded.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblEventsRecorded.Size = New System.Drawing.Size(136, 13)
+        Me.lblEventsRecorded.Size = New System.Drawing.Size(136, 14)
         Me.lblEventsRecorded.TabIndex = 14
         Me.lblEventsRecorded.Text = "Activities Recorded"
         Me.lblEventsRecorded.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -224,7 +224,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblEventsRecordedValue.Location = New System.Drawing.Point(169, 220)
         Me.lblEventsRecordedValue.Name = "lblEventsRecordedValue"
         Me.lblEventsRecordedValue.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblEventsRecordedValue.Size = New System.Drawing.Size(39, 13)
+        Me.lblEventsRecordedValue.Size = New System.Drawing.Size(39, 14)
         Me.lblEventsRecordedValue.TabIndex = 15
         Me.lblEventsRecordedValue.Text = "Label8"
         Me.lblEventsRecordedValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -236,7 +236,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblRecipient.Location = New System.Drawing.Point(11, 64)
         Me.lblRecipient.Name = "lblRecipient"
         Me.lblRecipient.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblRecipient.Size = New System.Drawing.Size(57, 13)
+        Me.lblRecipient.Size = New System.Drawing.Size(57, 14)
         Me.lblRecipient.TabIndex = 4
         Me.lblRecipient.Text = "Recipients"
         Me.lblRecipient.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -249,7 +249,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblSummary.Location = New System.Drawing.Point(61, 9)
         Me.lblSummary.Name = "lblSummary"
         Me.lblSummary.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblSummary.Size = New System.Drawing.Size(189, 16)
+        Me.lblSummary.Size = New System.Drawing.Size(189, 17)
         Me.lblSummary.TabIndex = 1
         Me.lblSummary.Text = "Communications Summary"
         Me.lblSummary.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -261,7 +261,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lbExceptionsRecordedValue.Location = New System.Drawing.Point(169, 248)
         Me.lbExceptionsRecordedValue.Name = "lbExceptionsRecordedValue"
         Me.lbExceptionsRecordedValue.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lbExceptionsRecordedValue.Size = New System.Drawing.Size(39, 13)
+        Me.lbExceptionsRecordedValue.Size = New System.Drawing.Size(39, 14)
         Me.lbExceptionsRecordedValue.TabIndex = 17
         Me.lbExceptionsRecordedValue.Text = "Label9"
         Me.lbExceptionsRecordedValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -273,7 +273,7 @@ Namespace Global.WIC.Windows.Vendor
         Me.lblExceptionsRecorded.Location = New System.Drawing.Point(12, 246)
         Me.lblExceptionsRecorded.Name = "lblExceptionsRecorded"
         Me.lblExceptionsRecorded.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblExceptionsRecorded.Size = New System.Drawing.Size(139, 13)
+        Me.lblExceptionsRecorded.Size = New System.Drawing.Size(139, 14)
         Me.lblExceptionsRecorded.TabIndex = 16
         Me.lblExceptionsRecorded.Text = "Exceptions Recorded"
         Me.lblExceptionsRecorded.TextAlign = System.Drawing.ContentAlignment.MiddleRight
