@@ -136,7 +136,7 @@ Partial Class frmVendorLetterGeneration
         Me.lblProgressStatus.Location = New System.Drawing.Point(93, 245)
         Me.lblProgressStatus.Name = "lblProgressStatus"
         Me.lblProgressStatus.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblProgressStatus.Size = New System.Drawing.Size(100, 13)
+        Me.lblProgressStatus.Size = New System.Drawing.Size(100, 14)
         Me.lblProgressStatus.TabIndex = 14
         Me.lblProgressStatus.Text = "Progress Status"
         Me.lblProgressStatus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter

@@ -154,7 +154,7 @@ Partial Class frmVendorLetterGenerationCustom
         Me.lblProgressStatus.Location = New System.Drawing.Point(91, 77)
         Me.lblProgressStatus.Name = "lblProgressStatus"
         Me.lblProgressStatus.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblProgressStatus.Size = New System.Drawing.Size(100, 13)
+        Me.lblProgressStatus.Size = New System.Drawing.Size(100, 14)
         Me.lblProgressStatus.TabIndex = 12
         Me.lblProgressStatus.Text = "Progress Status"
         Me.lblProgressStatus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
