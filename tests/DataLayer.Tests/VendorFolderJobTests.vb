@@ -386,4 +386,30 @@ Public Class VendorFolderJobTests
         Assert.Equal("Failed price limits", CType(letter.ReportDefinition.DataSource(0), VendorLetterItem).DeniedReason2)
     End Sub
 
+    ''' <summary>Issue 105: a store contact given the Salutation dictionary's Ms. (whose code 061 ctlContactManager saves) is
+    ''' greeted "Dear Ms. Stockton:" by the Vendor Application letter, whose template reads «Salutation» «LastName».</summary>
+    <Fact>
+    Public Sub AStoreContactGivenMsIsGreetedMsInALetter()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('705', 'Stockton Foods', '3')")
+        central.ExecuteNonQuery("INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode) VALUES (7051, '5 Oak St', 'Springfield', 'ZZ', '12345')")
+        central.ExecuteNonQuery("INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (7051, 'VENDOR', '705', 7051, 'Phys', 'Y')")
+        central.ExecuteNonQuery("INSERT INTO Contact (ContactID, Salutation, FirstName, LastName) SELECT 7051, EXTERNALID, 'Sandra', 'Stockton' FROM REFERENCEDICTIONARY WHERE CATEGORY = 'Salutation' AND DESCRIPTION = 'Ms.'")
+        central.ExecuteNonQuery("INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active) VALUES (7051, 'VENDOR', 705, 7051, 'WicContact', 'Y')")
+        Dim infos As New VendorInfos
+        infos.Add(CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("705"), GetType(VendorInfo)), VendorInfo))
+        Dim definitions As New List(Of WIC.MailMerge.MailMergeReportDefinition)
+        Dim blank As String = ""
+        Dim day As Date = Today
+        Dim generator As New WIC.Windows.Vendor.LetterMailMergeGenerator(infos, definitions, Nothing, Nothing, Nothing, Nothing, Nothing, blank, day, blank)
+        generator.chkStoreContact = True
+        generator.chkPhysical = True
+
+        generator.MainLoop(VendorLetterTypeEnum.vltVendorApplication)
+
+        Dim letter = CType(definitions(0).DataSource(0), VendorLetterItem)
+        Assert.Equal("Dear Ms. Stockton:", "Dear " & letter.Salutation & " " & letter.LastName & ":")
+    End Sub
+
 End Class

@@ -67,7 +67,7 @@ Public Class VendorViewJobTests
     Public Sub AResolvedComplaintIsReported()
         Dim central = mServices.NewCentralHelper()
         central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('653', 'Oak Market', '3')")
-        central.ExecuteNonQuery("INSERT INTO Contact (ContactID, Salutation, FirstName, LastName) VALUES (6531, '2', 'Rosa', 'Diaz')")
+        central.ExecuteNonQuery("INSERT INTO Contact (ContactID, Salutation, FirstName, LastName) VALUES (6531, 'Ms.', 'Rosa', 'Diaz')")
         central.ExecuteNonQuery("INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active, Title) VALUES (6531, 'VENDOR', 653, 6531, 'WicContact', 'Y', '2')")
         Dim request As String = String.Empty
         Call New Translator().toXML(New Complaint With {.VendorId = "653", .ReceivedDate = Date.Today, .IncidentDate = Date.Today, .ComplaintTypeId = 2, .ReportStaff = "clinic1", .FollowupStaff = "aide01", .ComplaintDescription = "Rude"}, request)
