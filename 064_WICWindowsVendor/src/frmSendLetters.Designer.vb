@@ -325,7 +325,7 @@ Partial Class frmSendLetters
         Me.lblLetterType.Location = New System.Drawing.Point(6, 13)
         Me.lblLetterType.Name = "lblLetterType"
         Me.lblLetterType.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblLetterType.Size = New System.Drawing.Size(74, 13)
+        Me.lblLetterType.Size = New System.Drawing.Size(74, 14)
         Me.lblLetterType.TabIndex = 0
         Me.lblLetterType.Text = "Letter Type"
         Me.lblLetterType.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -339,7 +339,7 @@ Partial Class frmSendLetters
         Me.lblLetterTypeData.Location = New System.Drawing.Point(85, 13)
         Me.lblLetterTypeData.Name = "lblLetterTypeData"
         Me.lblLetterTypeData.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblLetterTypeData.Size = New System.Drawing.Size(287, 13)
+        Me.lblLetterTypeData.Size = New System.Drawing.Size(287, 14)
         Me.lblLetterTypeData.TabIndex = 1
         Me.lblLetterTypeData.Text = "VendorLetterType"
         Me.lblLetterTypeData.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
