@@ -99,15 +99,20 @@ Public Class UnseenControlsTests
         Next
     End Sub
 
-    ''' <summary>Issue 105: VendorList Send Form Letters, Custom: the Custom Letter Sent Summary (064 frmLettersSentSummary): its captions and counts each
-    ''' hold a line of their font (Mono draws no line taller than its label: at 13 and 16 pixels high none showed).</summary>
+    ''' <summary>Issue 105: VendorList Send Form Letters: the Custom Letter Sent Summary (064 frmLettersSentSummary), the letter
+    ''' window's Letter Type (frmSendLetters) and the letter generation's Progress Status (frmVendorLetterGenerationCustom):
+    ''' each caption holds a line of its font (Mono draws no line taller than its label: at 13 and 16 pixels high none showed).</summary>
     <Fact>
-    Public Sub TheLettersSentSummaryCaptionsHoldALineOfTheirText()
-        Using summary As New WIC.Windows.Vendor.frmLettersSentSummary(Nothing, "Summary", "Letter", "Vendors", "2", "0", "0", "2", "0")
-            For Each c As Control In summary.Controls
-                If TypeOf c Is Label AndAlso c.Text <> "" Then Assert.True(c.Height > c.Font.Height, c.Name)
-            Next
-        End Using
+    Public Sub TheLetterWindowsCaptionsHoldALineOfTheirText()
+        For Each window As Form In {New WIC.Windows.Vendor.frmLettersSentSummary(Nothing, "Summary", "Letter", "Vendors", "2", "0", "0", "2", "0"), New WIC.Windows.Vendor.frmSendLetters(), New WIC.Windows.Vendor.frmVendorLetterGenerationCustom(Nothing, "Custom")}
+            Dim controls As New Stack(Of Control)(window.Controls.Cast(Of Control)())
+            Do While controls.Count > 0
+                Dim c = controls.Pop()
+                For Each child As Control In c.Controls : controls.Push(child) : Next
+                If TypeOf c Is Label AndAlso Not c.AutoSize AndAlso c.Text <> "" Then Assert.True(c.Height > c.Font.Height, window.Name & "." & c.Name)
+            Loop
+            window.Dispose()
+        Next
     End Sub
 
 End Class
