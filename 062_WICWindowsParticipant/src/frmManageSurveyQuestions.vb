@@ -48,9 +48,9 @@ Public Class frmManageSurveyQuestions
         lvwQuestions.Items.Clear()
         For Each question As UseCaption In mQuestions
             Dim item As New ListViewItem(question.Description)
-            item.SubItems.Add(question.WicStatus)
+            item.SubItems.Add(LocalCache.ReferenceDictionary.WicStatus.GetDescription(question.WicStatus))
             item.SubItems.Add(If(question.IsInUse, CStr(question.Ordinalposition), String.Empty))
-            item.SubItems.Add(question.Required)
+            item.SubItems.Add(LocalCache.ReferenceDictionary.UseCodeRequired.GetDescription(question.Required))
             item.Tag = question
             lvwQuestions.Items.Add(item)
         Next

@@ -190,4 +190,17 @@ Public Class RefUtilStateJobTests
         Assert.Contains("<DESCRIPTION>Yes, daily</DESCRIPTION>", WIC.LocalCache.ServiceInstance.SystemServices().GetLocalRefData(Today.AddDays(-1)))
     End Sub
 
+    <Fact>
+    Public Sub ALocalQuestionIsListedWithTheDescriptionsOfItsCategoryAndRequired()
+        ' Issue 108: Local Use Questions lists a Pregnant question saved with Required "Always" (frmManageSurveyQuestions).
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("010", "011")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO LOCALUSECAPTION (CAPTIONID, DESCRIPTION, WICSTATUS, ORDINALPOSITION, INUSE, AGENCYID, REQUIRED) VALUES (1081, 'Do you walk daily?', 'P', 1, 'Y', '010', 'AWS')")
+        Using questions As New WIC.Windows.Participant.frmManageSurveyQuestions(WIC.Security.FeatureTypeEnum.ParticipantSurvey, WIC.Security.AccessVerb.None)
+            questions.Show()
+            Dim item As ListViewItem = CType(questions.Controls.Find("lvwQuestions", True).Single(), ListView).Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Do you walk daily?")
+            Assert.Equal("Pregnant Always", item.SubItems(1).Text & " " & item.SubItems(3).Text)
+        End Using
+    End Sub
+
 End Class
