@@ -18,10 +18,13 @@ Public Class GroupedListBoxControl
     Private mTokenCount As Integer = 0
     Private mSavedCaretIndex As Integer = GroupedListBoxControl.DefaultIndex
     Private mUpdatingGroup As Boolean = False
+    ' Mono's ListBox answers no LB_GETCARETINDEX/LB_SETCARETINDEX; its own caret is the item last clicked or moved to.
+    Private Shared ReadOnly MonoFocusedItem As System.Reflection.PropertyInfo = If(Type.GetType("Mono.Runtime") Is Nothing, Nothing, GetType(ListBox).GetProperty("FocusedItem", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic))
 
     <DefaultValue(GetType(Integer), "-1")> _
     Public Property CaretIndex() As Integer
         Get
+            If MonoFocusedItem IsNot Nothing Then Return MonoFocusedItem.GetValue(Me, Nothing)
             Dim msg As New Message
             ' Reading Handle creates the window if it does not exist yet.
             msg.HWnd = Me.Handle
@@ -43,6 +46,7 @@ Public Class GroupedListBoxControl
             End If
 
             If (0 <= value AndAlso value < Me.Items.Count) Then
+                If MonoFocusedItem IsNot Nothing Then MonoFocusedItem.SetValue(Me, value, Nothing) : Return
                 Dim msg As New Message
                 msg.HWnd = Me.Handle
                 msg.Msg = GroupedListBoxControl.WindowsMessages.LB_SETCARETINDEX
