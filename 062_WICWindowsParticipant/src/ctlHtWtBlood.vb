@@ -13,6 +13,7 @@ Public Class ctlHtWtBlood
     Public Const BloodTabText As String = "Blood"
 
     Private mAllowUpdates As Boolean = True
+    Private mEnabled As Boolean = True
 
     ''' <summary>Raised with the text of the tab chosen ("Height/Weight" or "Blood").</summary>
     Public Event TabSelected(ByVal tabname As String)
@@ -84,8 +85,8 @@ Public Class ctlHtWtBlood
 
     Public Overrides Sub EnableControls(ByVal isDisabled As Boolean)
         MyBase.EnableControls(isDisabled)
-        btnAdd.Enabled = Not isDisabled AndAlso mAllowUpdates AndAlso Not IsViewOnly
-        btnEdit.Enabled = Not isDisabled AndAlso mAllowUpdates AndAlso Not IsViewOnly
+        mEnabled = isDisabled
+        SetButtons()
     End Sub
 
     Protected Overrides Sub OnSetControlValues()
@@ -96,8 +97,8 @@ Public Class ctlHtWtBlood
     End Sub
 
     Private Sub SetButtons()
-        btnAdd.Enabled = mAllowUpdates AndAlso Not IsViewOnly
-        btnEdit.Enabled = mAllowUpdates AndAlso Not IsViewOnly
+        btnAdd.Enabled = mAllowUpdates AndAlso mEnabled
+        btnEdit.Enabled = mAllowUpdates AndAlso mEnabled
     End Sub
 
     ''' <summary>

@@ -188,6 +188,28 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({"Healthy eating"}, summary.PrtGeTopicListItems.Cast(Of PrtGeTopicListItem)().Select(Function(t) t.Description))
     End Sub
 
+    ''' <summary>The folder (011 frmParticipantFolder), not loaded, with this page and participant, as its methods reach them.</summary>
+    Private Function Folder(pageName As String, page As System.Windows.Forms.Control, participant As WIC.Participant.Participant) As Object
+        Dim folderType As Type = Reflection.Assembly.LoadFrom(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(ParticipantFolderJobTests).Assembly.Location), "ParticipantFolder.exe")).GetType("ParticipantFolder.frmParticipantFolder")
+        Dim result As Object = Runtime.Serialization.FormatterServices.GetUninitializedObject(folderType)
+        folderType.GetProperty(pageName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(result, page)
+        folderType.GetField("mParticipant", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(result, participant)
+        Return result
+    End Function
+
+    Private Sub Run(folder As Object, method As String)
+        folder.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(folder, Nothing)
+    End Sub
+
+    ''' <summary>Issue 109: HT/WT/Blood as the folder enables it for a completed certification (EnableHtWt) offers Add and Edit.</summary>
+    <Fact>
+    Public Sub TheHtWtBloodPageTheFolderEnablesOffersAddAndEdit()
+        Dim page As New WIC.Windows.Participant.ctlHtWtBlood()
+        Run(Folder("CtlHtWtBlood", page, Instance.ParticipantServicesAgent().GetParticipant("00000101")), "EnableHtWt")
+
+        Assert.Equal({True, True}, {page.AddButton.Enabled, page.EditButton.Enabled})
+    End Sub
+
     ''' <summary>P2 Open Participant Folder (011 frmParticipantFolder): the shipped participants are loaded with their data
     ''' and their WIC category, which the folder's load shows in the participant list.</summary>
     <Fact>
