@@ -85,8 +85,8 @@ Public Class ctlFoodPrescription
 
     Public Overrides Sub EnableControls(ByVal isDisabled As Boolean)
         MyBase.EnableControls(isDisabled)
-        btnAdd.Enabled = Not isDisabled AndAlso Not IsViewOnly
-        btnEdit.Enabled = Not isDisabled AndAlso Not IsViewOnly AndAlso dgvPrescriptions.SelectedRows.Count > 0
+        btnAdd.Enabled = isDisabled AndAlso Not IsViewOnly
+        btnEdit.Enabled = isDisabled AndAlso Not IsViewOnly AndAlso dgvPrescriptions.SelectedRows.Count > 0
     End Sub
 
     ''' <summary>
@@ -115,7 +115,7 @@ Public Class ctlFoodPrescription
             Dim index As Integer = dgvPrescriptions.Rows.Add(prescription.PrescriptionDate.ToString("MM/dd/yyyy"), itemCount)
             dgvPrescriptions.Rows(index).Tag = prescription
         Next
-        btnEdit.Enabled = Not IsViewOnly AndAlso dgvPrescriptions.Rows.Count > 0
+        btnEdit.Enabled = IsEnabled AndAlso Not IsViewOnly AndAlso dgvPrescriptions.Rows.Count > 0
     End Sub
 
     ''' <summary>

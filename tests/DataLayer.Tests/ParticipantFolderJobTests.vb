@@ -210,6 +210,24 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({True, True}, {page.AddButton.Enabled, page.EditButton.Enabled})
     End Sub
 
+    ''' <summary>Issue 109: Food Prescription as the folder disables it (DisableFoodPrescription, then its list of every
+    ''' prescription) has Add and Edit greyed, and once the folder enables it (EnableFoodPrescription) Add on.</summary>
+    <Fact>
+    Public Sub TheFoodPrescriptionPageTheFolderDisablesIsGreyedAndOnceEnabledOffersAdd()
+        Dim participant = Instance.ParticipantServicesAgent().GetParticipant("00000101")
+        participant.FoodPrescriptions = New WIC.FoodInstruments.FoodPrescriptions()
+        participant.FoodPrescriptions.Add(New WIC.FoodInstruments.FoodPrescription() With {.PrescriptionDate = Today})
+        Dim page As New WIC.Windows.Participant.ctlFoodPrescription()
+        Dim pageFolder As Object = Folder("CtlFoodPrescription", page, participant)
+        Run(pageFolder, "DisableFoodPrescription")
+        page.ShowPreviousPrescriptions = True
+        Dim seen As New List(Of Boolean) From {page.AddButton.Enabled, page.Controls.Find("btnEdit", True).Single().Enabled}
+        Run(pageFolder, "EnableFoodPrescription")
+        seen.Add(page.AddButton.Enabled)
+
+        Assert.Equal({False, False, True}, seen)
+    End Sub
+
     ''' <summary>P2 Open Participant Folder (011 frmParticipantFolder): the shipped participants are loaded with their data
     ''' and their WIC category, which the folder's load shows in the participant list.</summary>
     <Fact>
