@@ -59,11 +59,12 @@ Public Class frmInterviewAgencyContact
     End Property
 
     ''' <summary>
-    ''' The certification the contact belongs to: the participant's current one.
+    ''' The certification the contact belongs to: the participant's current one in the guided
+    ''' script; none in the folder, as ctlInterviewAgencyTab.CertStartDate.
     ''' </summary>
     Private ReadOnly Property CertStartDate() As Date
         Get
-            If mParticipant IsNot Nothing AndAlso mParticipant.Certification IsNot Nothing Then
+            If mTabMode = ctlParticipantControlBase.ModeEnum.CertGuidedScript AndAlso mParticipant IsNot Nothing AndAlso mParticipant.Certification IsNot Nothing Then
                 Return mParticipant.Certification.StartDate
             End If
             Return Nothing

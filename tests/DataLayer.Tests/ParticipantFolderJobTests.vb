@@ -228,6 +228,27 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({False, False, True}, seen)
     End Sub
 
+    ''' <summary>Issue 109, Nutrition Assessment > Add Contact (062 frmInterviewAgencyContact, opened with the tab's mode): a new
+    ''' contact takes the certification's start date in the guided script only, as ctlInterviewAgencyTab.CertStartDate does.</summary>
+    <Fact>
+    Public Sub ANewContactTakesTheCertificationsStartDateInTheGuidedScriptOnly()
+        Dim seen As New List(Of Date)
+        Using clock As New System.Windows.Forms.Timer() With {.Interval = 500}
+            AddHandler clock.Tick, Sub() System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) Not TypeOf f Is WIC.Windows.Participant.frmInterviewAgencyContact).ToList().ForEach(Sub(f) f.Close())
+            clock.Start()
+            For Each mode In {WIC.Windows.Participant.ctlParticipantControlBase.ModeEnum.ParticipantFolder, WIC.Windows.Participant.ctlParticipantControlBase.ModeEnum.CertGuidedScript}
+                Dim participant = Instance.ParticipantServicesAgent().GetParticipant("00000101")
+                participant.Certification = New Certification() With {.StartDate = #12/1/2026#}
+                Using window As New WIC.Windows.Participant.frmInterviewAgencyContact(mode) With {.Participant = participant}
+                    window.Show()
+                    seen.Add(CType(window.GetType().GetField("mContact", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(window), NutritionAssessmentContactPackage).Contact.CertStartDate)
+                End Using
+            Next
+        End Using
+
+        Assert.Equal({Date.MinValue, #12/1/2026#}, seen)
+    End Sub
+
     ''' <summary>P2 Open Participant Folder (011 frmParticipantFolder): the shipped participants are loaded with their data
     ''' and their WIC category, which the folder's load shows in the participant list.</summary>
     <Fact>
