@@ -10,6 +10,7 @@ Public Class frmGenerateAddressLabelForChecks
 
     Public Sub New()
         InitializeComponent()
+        CtlAddressLabels.chkGenerateLabelsFirst.Checked = True
     End Sub
 
 End Class

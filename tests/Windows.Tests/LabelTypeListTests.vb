@@ -13,4 +13,15 @@ Public Class LabelTypeListTests
         End Using
     End Sub
 
+    ''' <summary>Issue 110: the benefits' address label dialog (009 frmGenerateAddressLabelForChecks, opened by
+    ''' CheckProcess.GenerateAddressLabels) opens with its label printer and stock to choose.</summary>
+    <Fact>
+    Public Sub TheBenefitsAddressLabelDialogOpensWithThePrinterAndStockToChoose()
+        Using dialog As New WIC.Windows.Common.frmGenerateAddressLabelForChecks()
+            dialog.Show()
+
+            Assert.True(dialog.CtlAddressLabels.cboLabelPrinters.Enabled AndAlso dialog.CtlAddressLabels.cboLabelType.Enabled)
+        End Using
+    End Sub
+
 End Class
