@@ -2,10 +2,10 @@
 ''' The fixed adjunctive eligibility programmes, by their ADJUNCTIVEID in
 ''' ADJUNCTIVEINCOMEELIGIBILITY (the same ids as the income calculator's FoodStampsID to OtherID).
 ''' </summary>
-Public Enum AdjunctiveEligibilty As Integer
-    FoodStamps = 1
-    TANFAsstFood = 2
-    Medicaid = 3
-    FDPIR = 4
-    OTHER = 5
-End Enum
+Public NotInheritable Class AdjunctiveEligibilty
+    Public Const FoodStamps As Integer = 1
+    Public Const TANFAsstFood As Integer = 2
+    Public Const Medicaid As Integer = 3
+    Public Const FDPIR As Integer = 4
+    Public Const OTHER As Integer = 5
+End Class

@@ -41,4 +41,16 @@ Public Class IncomeEligibilityTests
         Assert.Equal(#1/5/2026#, CDate(helper.ExecuteScalar("SELECT ORIGINALSCREENDATE FROM INCOMECONTACT WHERE STATEWICID = '30000001' AND SCREENDATE = '2026-03-12'")))
     End Sub
 
+    ''' <summary>Issue 110: Copy (062 frmIncomeCalculator) drops an inactive fixed programme by the id it collected as
+    ''' AdjunctiveEligibilty's member as text.</summary>
+    <Fact>
+    Public Sub CopyDropsAnInactiveFixedProgrammeByItsCollectedId()
+        Dim contact As New AdjunctiveEligibilityContact(New dsAdjEligibilityContact)
+        contact.AddAdjunctiveEligibilityContactRow("30000001", #2/10/2026#, 1, "1", "N", "clinic1")
+
+        contact.DeleteAdjunctiveEligibilityContactRow("30000001", "2/10/2026", WIC.Windows.Participant.AdjunctiveEligibilty.FoodStamps.ToString())
+
+        Assert.Equal(0, contact.DataSet.INCOMECONTACTADJUNCTIVEITEM.Rows.Count)
+    End Sub
+
 End Class
