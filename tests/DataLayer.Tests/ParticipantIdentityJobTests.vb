@@ -79,6 +79,29 @@ Public Class PotentialDuplicateParticipantsJobTests
 
 End Class
 
+''' <summary>Issue 110: a pair resolved as duplicates (062 frmComparePotentialDuplicateParticipants) lists in the kept
+''' participant's Demographics (062 ctlDemographics LoadDuplicates) with the other's name and the key View Dupe opens.</summary>
+Public Class DuplicatesOnDemographicsJobTests
+    Inherits ClinicJobTestBase
+    Implements IClassFixture(Of StandInServer)
+
+    Public Sub New(server As StandInServer)
+        MyBase.New(server)
+    End Sub
+
+    <Fact>
+    Public Sub APairResolvedAsDuplicatesGivesTheOthersNameAndFolderKey()
+        AddHousehold("10000001")
+        AddMember("20000001", "10000001", "Ann", New Date(1995, 4, 12), "P")
+        AddMember("20000002", "10000001", "Anne", New Date(1995, 4, 12), "P")
+        Exec("INSERT INTO DuplicateParticipants (DuplicateParticipantID, StateWICID1, StateWICID2, PercentMatch, IsDuplicate, MODIFYUSERID, MODIFYDTTM) VALUES ('2000000120000002', '20000001', '20000002', 100, 'Y', 'clinic1', '2026-12-18')")
+
+        Dim dr = Instance.ParticipantServicesAgent().GetDuplicateParticipantsByStateWicID("20000001").uspGetPotentialDupliateParticipants.Single()
+        Assert.Equal("Lee, Anne 20000002 010 011", dr.DisplayName2 & " " & dr.StateWICID2 & " " & dr.CAgencyID & " " & dr.CServiceSiteID)
+    End Sub
+
+End Class
+
 ''' <summary>P13 Duplicate participant investigation results (062 frmInvestigationResults by WIC ID, frmInvestigationResult:
 ''' SaveInvestigationCode) over the pairs the month end's dual enrollment run (041 DualEnrollment) records in
 ''' DUPLICATEENROLLPARTICIPATION: one woman enrolled again at the North Clinic this month, both redeeming.</summary>
