@@ -119,7 +119,7 @@ Partial Public Class CtlReportInputBase
                 ShowReportBy = True
                 rdoReportByAll.Visible = .ShowReportByAll
                 rdoReportByState.Visible = .ShowReportByState
-                rdoReportByAgency.Visible = .ShowReportByAgency OrElse Not (.ShowReportByAll OrElse .ShowReportByState)
+                rdoReportByAgency.Visible = True
             End If
             ShowGranteeDropDown = .ShowGranteeDropDown
             ShowAgencyDropDown = .ShowAgencyDropDown

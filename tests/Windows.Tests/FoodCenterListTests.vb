@@ -35,4 +35,14 @@ Public Class FoodCenterListTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AStateReportReportedByStateOffersAgency()
+        Using form As New Form(), input As New CtlReportInputBase()
+            form.Controls.Add(input)
+            input.ReportInvoker = New WIC.Windows.Participant.BfDurationIsBfInvoker(CType(Nothing, System.Drawing.Icon))
+            form.Show()
+            Assert.True(CType(input.Controls.Find("rdoReportByAgency", True)(0), RadioButton).Visible)
+        End Using
+    End Sub
+
 End Class
