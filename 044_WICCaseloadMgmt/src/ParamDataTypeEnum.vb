@@ -5,5 +5,5 @@
 Public Enum ParamDataTypeEnum
     [Char] = SqlDbType.Char
     [Integer] = SqlDbType.Int
-    SmallInteger = SqlDbType.SmallInt
+    SmallInteger = SqlDbType.Int
 End Enum

@@ -6,14 +6,12 @@
 -- @ServiceSiteID, ids joined with commas, when given), 4 each grantee (@GranteeID alone when not 0) of its agencies
 -- (GRANTEECLINIC), 3 agencies and state; the average a month over the months up to @ReportingCYM, and each month's count
 -- as a percent of the scope's participants of that WIC status that month. Columns in the order the caller copies them.
--- @ReportingCYM, which 022 SystemManager.GetSprocDataSet sends without its value (a smallint), is the current issue month
--- of PROCESSCONTROL when it comes as NULL.
--- Parameters: @ReportBy int, @ReportingCYM smallint, @GranteeID int, @AgencyID char(3), @ServiceSiteID varchar(4000)
+-- Parameters: @ReportBy int, @ReportingCYM int, @GranteeID int, @AgencyID char(3), @ServiceSiteID varchar(4000)
 SET NOCOUNT ON;
 WITH fiscal AS (SELECT e, fy, (e / 100) * 12 + e % 100 - (fy * 12 + 10) + 1 AS n,
                   (fy + 0) * 100 + 10 AS OctCYM, (fy + 0) * 100 + 11 AS NovCYM, (fy + 0) * 100 + 12 AS DecCYM, (fy + 1) * 100 + 1 AS JanCYM, (fy + 1) * 100 + 2 AS FebCYM, (fy + 1) * 100 + 3 AS MarCYM, (fy + 1) * 100 + 4 AS AprCYM, (fy + 1) * 100 + 5 AS MayCYM, (fy + 1) * 100 + 6 AS JunCYM, (fy + 1) * 100 + 7 AS JulCYM, (fy + 1) * 100 + 8 AS AugCYM, (fy + 1) * 100 + 9 AS SepCYM
-           FROM (SELECT IFNULL(CAST(@ReportingCYM AS INTEGER), (SELECT CAST(strftime('%Y%m', CURRENTMONTHENDDT) AS INTEGER) FROM PROCESSCONTROL)) AS e,
-                        CASE WHEN IFNULL(CAST(@ReportingCYM AS INTEGER), (SELECT CAST(strftime('%Y%m', CURRENTMONTHENDDT) AS INTEGER) FROM PROCESSCONTROL)) % 100 >= 10 THEN IFNULL(CAST(@ReportingCYM AS INTEGER), (SELECT CAST(strftime('%Y%m', CURRENTMONTHENDDT) AS INTEGER) FROM PROCESSCONTROL)) / 100 ELSE IFNULL(CAST(@ReportingCYM AS INTEGER), (SELECT CAST(strftime('%Y%m', CURRENTMONTHENDDT) AS INTEGER) FROM PROCESSCONTROL)) / 100 - 1 END AS fy)),
+           FROM (SELECT CAST(@ReportingCYM AS INTEGER) AS e,
+                        CASE WHEN CAST(@ReportingCYM AS INTEGER) % 100 >= 10 THEN CAST(@ReportingCYM AS INTEGER) / 100 ELSE CAST(@ReportingCYM AS INTEGER) / 100 - 1 END AS fy)),
      reported AS (SELECT c.* FROM CASELOADCOUNT c, fiscal p
            WHERE c.RPTEDTHISMONTH = 'Y' AND c.PARTICIPATIONCYM BETWEEN p.fy * 100 + 10 AND p.e
              AND c.STATEWICID NOT IN ('PAIDNISS', 'FICOMPBY', 'FICOMPLY')),

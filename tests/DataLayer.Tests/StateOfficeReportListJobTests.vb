@@ -104,4 +104,18 @@ Public Class StateOfficeReportListJobTests
         Assert.Single(data.ReconciliationErrors)
     End Sub
 
+    ''' <summary>
+    ''' Reported Participation Monthly (uspReportedParticipationMonthly) for the month before: that month's reported
+    ''' participants, none of the current month's.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportedParticipationMonthlyOfAnEarlierMonthCountsOnlyTheMonthsUpToIt()
+        Dim earlier As Date = mMonth.AddMonths(-1)
+        For Each p In {("M0000001", earlier), ("M0000002", mMonth)}
+            Exec("INSERT INTO CASELOADCOUNT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, AGENCYID, SERVICESITEID, WICSTATUS, PRIORITY, RPTEDTHISMONTH) VALUES ({0:yyyyMM}, '{1}', '0', '010', '011', 'I', '2', 'Y')", p.Item2, p.Item1)
+        Next
+        Dim rows = ReportRows(ServiceInstance.CaseLoadServices().GenerateHighRiskOutReach(earlier.Month, earlier.Year, "", "", "", StateOfficeReportEnum.State, 2, InvokedFromTypeEnum.WindowsClient))
+        Assert.Equal({"ZZZ:1:0"}, rows.Where(Function(r) CStr(r("Priority")) = "2").Select(Function(r) r("AgencyID") & ":" & r(MonthName(earlier.Month, True) & "Cnt") & ":" & r(MonthName(mMonth.Month, True) & "Cnt")))
+    End Sub
+
 End Class
