@@ -48,10 +48,10 @@ Public Class MedicalPrescriptionExpirationDateInvoker
             FromDate = rptdlgbase.ApplicationFromDate
             ToDate = rptdlgbase.ApplicationToDate
             ReportPeriod = rptdlgbase.DisplayDateRange
-            ListItems = ServiceAgents.Instance.ParticipantServicesAgent().GetMedicalPrescriptionsRxExpirationReportData(FromDate, ToDate, rptdlgbase.GranteeIDs, rptdlgbase.AgencyIDs, rptdlgbase.ServiceSiteIDs, False, False, OutputDestination = WIC.Reporting.OutputDestination.Spreadsheet)
+            ListItems = ServiceAgents.Instance.ParticipantServicesAgent().GetMedicalPrescriptionsRxExpirationReportData(FromDate, ToDate, rptdlgbase.GranteeIDs, rptdlgbase.AgencyIDs, rptdlgbase.ServiceSiteIDs, Me.ReportType = CrystalReportTypeEnum.MedicalPrescriptionExpirationDate, Me.ReportType = CrystalReportTypeEnum.MedicalPrescriptionExpirationDateInState, OutputDestination = WIC.Reporting.OutputDestination.Spreadsheet)
         Else
             ReportPeriod = FromDate.ToString("MM\/dd\/yyyy") & " - " & ToDate.ToString("MM\/dd\/yyyy")
-            ListItems = ServiceAgents.Instance.ParticipantServicesAgent().GetMedicalPrescriptionsRxExpirationReportData(FromDate, ToDate)
+            ListItems = ServiceAgents.Instance.ParticipantServicesAgent().GetMedicalPrescriptionsRxExpirationReportData(FromDate, ToDate, , , , Me.ReportType = CrystalReportTypeEnum.MedicalPrescriptionExpirationDate, Me.ReportType = CrystalReportTypeEnum.MedicalPrescriptionExpirationDateInState)
         End If
 
         Dim dsReportData As DataSet = ObjectTranslator.toDataSet(ListItems, GetType(MedicalPrescriptionRxExpirationListItems), GetType(MedicalPrescriptionRxExpirationListItem))

@@ -42,6 +42,29 @@ Public Class StateReportListJobTests
         Assert.Equal({"20000301:Dr Hale:Food allergy"}, expiring.Rows.Cast(Of DataRow).Select(Function(r) r("STATEWICID") & ":" & r("PhysicianName") & ":" & r("Reason")))
     End Sub
 
+    Private Class ExpirationReport
+        Inherits WIC.Windows.Participant.MedicalPrescriptionExpirationDateInvoker
+        Public Sub New(type As CrystalReportTypeEnum)
+            MyBase.New(type, Nothing)
+        End Sub
+        Public Function Items() As String()
+            FromDate = New Date(2026, 12, 1)
+            ToDate = New Date(2026, 12, 31)
+            Return GetReportData(Nothing).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Description"))).ToArray()
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub TheSpecialFormulaExpirationReportListsTheFormulaAndTheNonFormulaReportTheOtherItem()
+        AddInfantAndChild(341)
+        Exec("INSERT INTO FOODITEM (FOODITEMID, BASEFOODCATEGORYID, DESCRIPTION, ACTIVE, REQUIRESMEDICALRX) VALUES (341, 'A', 'Soy formula', 'Y', 'Y'), (342, '1', 'Medical food', 'Y', 'Y')")
+        Exec("INSERT INTO FOODITEMFORMULA (FOODITEMFORMULAID, FOODITEMID, FORMULATYPE) VALUES (341, 341, 'N')")
+        Exec("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, SPECIALRXSTART, SPECIALRXEND, PHYSICIANNAME) VALUES ('20000341', '2026-11-10', 341, 9, '2026-11-10', '2026-12-20', 'Dr Hale'), ('20000342', '2026-11-10', 342, 4, '2026-11-10', '2026-12-15', 'Dr Hale')")
+
+        Assert.Equal({"Soy formula"}, New ExpirationReport(CrystalReportTypeEnum.MedicalPrescriptionExpirationDate).Items().Where(Function(d) d = "Soy formula" OrElse d = "Medical food"))
+        Assert.Equal({"Medical food"}, New ExpirationReport(CrystalReportTypeEnum.MedicalPrescriptionExpirationDateInState).Items().Where(Function(d) d = "Soy formula" OrElse d = "Medical food"))
+    End Sub
+
     <Fact>
     Public Sub NutritionalRiskFactorsAtCertificationCountTheQuartersCertificationsByCategory()
         AddInfantAndChild(311)
