@@ -3,7 +3,8 @@
 -- table): each infant or child member of the selected clinics whose breastfeeding was recorded (CHILD
 -- BFINFORMATIONDATE) from @startDate up to (not including) @expireDate and who was breastfed then, with the member's
 -- grantee, race and ethnicity and the days breastfed from the start of breastfeeding (or birth) to that record.
--- @clinicKeyList: agency id and clinic id (three characters each, space-padded) run together, joined with commas.
+-- @clinicKeyList: agency id and clinic id (three characters each, space-padded) run together, joined with commas;
+-- empty: all clinics of @agencyId (empty: all agencies) of @granteeId (0: all).
 -- Parameters: @startDate date, @expireDate date, @granteeId int, @agencyId varchar(3), @clinicKeyList varchar(8000)
 SET NOCOUNT ON;
 SELECT IFNULL(g.GRANTEEID, 0) AS GranteeId, g.NAME AS GranteeName, a.AGENCYID AS AgencyId, a.NAME AS AgencyName,
@@ -19,7 +20,9 @@ JOIN SERVICESITE s ON s.AGENCYID = m.AGENCYID AND s.SERVICESITEID = m.SERVICESIT
 LEFT JOIN GRANTEECLINIC gc ON gc.AGENCYID = m.AGENCYID
 LEFT JOIN GRANTEE g ON g.GRANTEEID = gc.GRANTEEID
 LEFT JOIN RACEETHNICITY r ON r.WICRACEETHNICITYCD = m.RACEETHNICITY
-WHERE ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%'
+WHERE (IFNULL(@clinicKeyList, '') = '' OR ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%')
+  AND (IFNULL(@agencyId, '') = '' OR m.AGENCYID = @agencyId)
+  AND (IFNULL(@granteeId, 0) = 0 OR EXISTS (SELECT 1 FROM GRANTEECLINIC gs WHERE gs.AGENCYID = m.AGENCYID AND gs.GRANTEEID = @granteeId))
   AND m.WICSTATUS IN ('I', 'C') AND c.CURRENTLYBREASTFED = 'Y'
   AND c.BFINFORMATIONDATE >= @startDate AND c.BFINFORMATIONDATE < @expireDate
 ORDER BY a.AGENCYID, s.SERVICESITEID, m.STATEWICID;

@@ -4,7 +4,8 @@
 -- ended (CHILD BREASTFEEDINGEND) in the month of @startDate, with the member's grantee, race and ethnicity, the days
 -- breastfed from the start of breastfeeding (or birth) to its end, whether it ended before the certification's due
 -- date (BFStopBeforeEnd) and whether it ended before the certification began (BFStopBeforeCert).
--- @clinicKeyList: agency id and clinic id (three characters each, space-padded) run together, joined with commas.
+-- @clinicKeyList: agency id and clinic id (three characters each, space-padded) run together, joined with commas;
+-- empty: all clinics of @agencyId (empty: all agencies) of @granteeId (0: all).
 -- Parameters: @startDate date, @granteeId int, @agencyId varchar(3), @clinicKeyList varchar(8000)
 SET NOCOUNT ON;
 SELECT IFNULL(g.GRANTEEID, 0) AS GranteeId, g.NAME AS GranteeName, a.AGENCYID AS AgencyId, a.NAME AS AgencyName,
@@ -22,7 +23,9 @@ JOIN SERVICESITE s ON s.AGENCYID = m.AGENCYID AND s.SERVICESITEID = m.SERVICESIT
 LEFT JOIN GRANTEECLINIC gc ON gc.AGENCYID = m.AGENCYID
 LEFT JOIN GRANTEE g ON g.GRANTEEID = gc.GRANTEEID
 LEFT JOIN RACEETHNICITY r ON r.WICRACEETHNICITYCD = m.RACEETHNICITY
-WHERE ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%'
+WHERE (IFNULL(@clinicKeyList, '') = '' OR ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%')
+  AND (IFNULL(@agencyId, '') = '' OR m.AGENCYID = @agencyId)
+  AND (IFNULL(@granteeId, 0) = 0 OR EXISTS (SELECT 1 FROM GRANTEECLINIC gs WHERE gs.AGENCYID = m.AGENCYID AND gs.GRANTEEID = @granteeId))
   AND m.WICSTATUS IN ('I', 'C') AND c.EVERBREASTFED = 'Y'
   AND c.BREASTFEEDINGEND >= date(@startDate, 'start of month') AND c.BREASTFEEDINGEND < date(@startDate, 'start of month', '+1 month')
 ORDER BY a.AGENCYID, s.SERVICESITEID, m.STATEWICID;

@@ -4,7 +4,8 @@
 -- (not including) @expireDate with a member of the selected clinics, a row for each topic discussed (one with no
 -- topic when none was recorded), with the counselor, the contact type (CounselorContactType list), the member's WIC
 -- category and the latest pregnancy's expected and delivery's actual date.
--- @clinicKeyList: agency id and clinic id (three characters each, space-padded) run together, joined with commas.
+-- @clinicKeyList: agency id and clinic id (three characters each, space-padded) run together, joined with commas;
+-- empty: all clinics of @agencyId (empty: all agencies) of @granteeId (0: all).
 -- Parameters: @startDate date, @expireDate date, @granteeId int, @agencyId varchar(3), @clinicKeyList varchar(8000)
 SET NOCOUNT ON;
 SELECT IFNULL(g.GRANTEEID, 0) AS GranteeId, g.NAME AS GranteeName, a.AGENCYID AS AgencyId, a.NAME AS AgencyName,
@@ -28,6 +29,8 @@ LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'CounselorContactType' AND d.EXT
 LEFT JOIN WICSTATUS w ON w.WICSTATUS = IFNULL(c.WICSTATUS, m.WICSTATUS)
 LEFT JOIN GRANTEECLINIC gc ON gc.AGENCYID = m.AGENCYID
 LEFT JOIN GRANTEE g ON g.GRANTEEID = gc.GRANTEEID
-WHERE ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%'
+WHERE (IFNULL(@clinicKeyList, '') = '' OR ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%')
+  AND (IFNULL(@agencyId, '') = '' OR m.AGENCYID = @agencyId)
+  AND (IFNULL(@granteeId, 0) = 0 OR EXISTS (SELECT 1 FROM GRANTEECLINIC gs WHERE gs.AGENCYID = m.AGENCYID AND gs.GRANTEEID = @granteeId))
   AND c.CONTACTDATE >= @startDate AND c.CONTACTDATE < @expireDate
 ORDER BY a.AGENCYID, s.SERVICESITEID, CounselorName, c.CONTACTDATE, m.STATEWICID;

@@ -5,6 +5,7 @@
 -- a row for each counselor, with the number of that counselor's contacts in the first month after delivery, months
 -- two and three, months four to six and after the sixth month.
 -- @clinicKeyList: agency id and clinic id (three characters each, space-padded) run together, joined with commas;
+-- empty: all clinics of @agencyId (empty: all agencies) of @granteeId (0: all);
 -- @wicStatusList: WIC categories joined with commas (empty: all).
 -- Parameters: @startDate date, @expireDate date, @granteeId int, @agencyId varchar(3), @clinicKeyList varchar(8000), @wicStatusList varchar(10)
 SET NOCOUNT ON;
@@ -24,7 +25,9 @@ JOIN POSTPARTUM p ON p.POSTPARTUMID = (SELECT x.POSTPARTUMID FROM POSTPARTUM x W
                                        ORDER BY x.ACTDELIVDATE DESC LIMIT 1)
 JOIN BFCOUNSELORCONTACT c ON c.STATEWICID = m.STATEWICID AND c.CONTACTDATE >= date(p.ACTDELIVDATE)
 LEFT JOIN BFCOUNSELOR b ON b.BFCOUNSELORID = c.BFCOUNSELORID
-WHERE ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%'
+WHERE (IFNULL(@clinicKeyList, '') = '' OR ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%')
+  AND (IFNULL(@agencyId, '') = '' OR m.AGENCYID = @agencyId)
+  AND (IFNULL(@granteeId, 0) = 0 OR EXISTS (SELECT 1 FROM GRANTEECLINIC gs WHERE gs.AGENCYID = m.AGENCYID AND gs.GRANTEEID = @granteeId))
   AND (IFNULL(@wicStatusList, '') = '' OR ',' || @wicStatusList || ',' LIKE '%,' || m.WICSTATUS || ',%')
   AND IFNULL(m.TERMINATED, 'N') <> 'Y'
   AND p.ACTDELIVDATE >= @startDate AND p.ACTDELIVDATE < @expireDate

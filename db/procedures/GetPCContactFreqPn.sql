@@ -5,7 +5,8 @@
 -- counselor contacts, a row for each counselor, with the number of that counselor's contacts in each month of the
 -- pregnancy (month one starts 280 days before the expected delivery; earlier contacts count in month one, later
 -- ones in month nine) and in all.
--- @clinicIdList: clinic ids, space-padded, joined with commas.
+-- @clinicIdList: clinic ids, space-padded, joined with commas;
+-- empty: all clinics of @agencyId (empty: all agencies) of @granteeId (0: all).
 -- Parameters: @startDate date, @expireDate date, @granteeId int, @agencyId varchar(3), @clinicIdList varchar(8000)
 SET NOCOUNT ON;
 SELECT 0 AS GranteeId, '' AS GranteeName, AgencyId, AgencyName, ClinicId, ClinicName, StateWicId, ParticipantName,
@@ -25,8 +26,8 @@ FROM (SELECT a.AGENCYID AS AgencyId, a.NAME AS AgencyName, s.SERVICESITEID AS Cl
                                            ORDER BY x.PREGRCDDATE DESC LIMIT 1)
       JOIN BFCOUNSELORCONTACT c ON c.STATEWICID = m.STATEWICID
       LEFT JOIN BFCOUNSELOR b ON b.BFCOUNSELORID = c.BFCOUNSELORID
-      WHERE m.AGENCYID = @agencyId
-        AND ',' || REPLACE(@clinicIdList, ' ', '') || ',' LIKE '%,' || m.SERVICESITEID || ',%'
+      WHERE (IFNULL(@agencyId, '') = '' OR m.AGENCYID = @agencyId) AND (IFNULL(@granteeId, 0) = 0 OR EXISTS (SELECT 1 FROM GRANTEECLINIC gs WHERE gs.AGENCYID = m.AGENCYID AND gs.GRANTEEID = @granteeId))
+        AND (IFNULL(@clinicIdList, '') = '' OR ',' || REPLACE(@clinicIdList, ' ', '') || ',' LIKE '%,' || m.SERVICESITEID || ',%')
         AND m.WICSTATUS = 'P' AND IFNULL(m.TERMINATED, 'N') <> 'Y'
         AND p.EXPDELIVDATE >= @startDate AND p.EXPDELIVDATE < @expireDate) t
 GROUP BY AgencyId, AgencyName, ClinicId, ClinicName, StateWicId, ParticipantName, ExpectedDeliveryDate, CounselorId, CounselorName

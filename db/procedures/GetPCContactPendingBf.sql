@@ -5,7 +5,8 @@
 -- (CHILD) and how long it has been breastfed, her latest referral to a peer counselor and latest peer counselor
 -- contact and that counselor, and the household's mailing address; with @hasNoContacts only those with no contact
 -- since the delivery.
--- @clinicKeyList: agency id and clinic id (three characters each, space-padded) run together, joined with commas.
+-- @clinicKeyList: agency id and clinic id (three characters each, space-padded) run together, joined with commas;
+-- empty: all clinics of @agencyId (empty: all agencies) of @granteeId (0: all).
 -- Parameters: @startDate date, @expireDate date, @granteeId int, @agencyId varchar(3), @clinicKeyList varchar(8000), @hasNoContacts bit
 SET NOCOUNT ON;
 SELECT 0 AS GranteeId, '' AS GranteeName, a.AGENCYID AS AgencyId, a.NAME AS AgencyName, s.SERVICESITEID AS ClinicId,
@@ -32,7 +33,9 @@ LEFT JOIN MEMBER k ON k.STATEWICID = ch.STATEWICID
 LEFT JOIN BFCOUNSELORCONTACT c ON c.BFCOUNSELORCONTACTID = (SELECT y.BFCOUNSELORCONTACTID FROM BFCOUNSELORCONTACT y
                                   WHERE y.STATEWICID = m.STATEWICID ORDER BY y.CONTACTDATE DESC LIMIT 1)
 LEFT JOIN BFCOUNSELOR b ON b.BFCOUNSELORID = c.BFCOUNSELORID
-WHERE ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%'
+WHERE (IFNULL(@clinicKeyList, '') = '' OR ',' || REPLACE(@clinicKeyList, ' ', '') || ',' LIKE '%,' || m.AGENCYID || m.SERVICESITEID || ',%')
+  AND (IFNULL(@agencyId, '') = '' OR m.AGENCYID = @agencyId)
+  AND (IFNULL(@granteeId, 0) = 0 OR EXISTS (SELECT 1 FROM GRANTEECLINIC gs WHERE gs.AGENCYID = m.AGENCYID AND gs.GRANTEEID = @granteeId))
   AND m.WICSTATUS = 'B' AND IFNULL(m.TERMINATED, 'N') <> 'Y'
   AND m.APPLICATIONDATE >= @startDate AND m.APPLICATIONDATE < @expireDate
   AND (@hasNoContacts = 0 OR c.CONTACTDATE IS NULL OR c.CONTACTDATE < IFNULL(p.ACTDELIVDATE, m.APPLICATIONDATE))

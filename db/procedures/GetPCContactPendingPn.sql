@@ -4,7 +4,8 @@
 -- applied from @startDate up to (not including) @expireDate, with her latest pregnancy's expected delivery date, her
 -- latest referral to a peer counselor and latest peer counselor contact (BFCOUNSELORCONTACT) and that counselor, and
 -- the household's mailing address; with @hasNoContacts only those with no contact since her pregnancy was recorded.
--- @clinicIdList: clinic ids, space-padded, joined with commas.
+-- @clinicIdList: clinic ids, space-padded, joined with commas;
+-- empty: all clinics of @agencyId (empty: all agencies) of @granteeId (0: all).
 -- Parameters: @startDate date, @expireDate date, @granteeId int, @agencyId varchar(3), @clinicIdList varchar(8000), @hasNoContacts bit
 SET NOCOUNT ON;
 SELECT 0 AS GranteeId, '' AS GranteeName, a.AGENCYID AS AgencyId, a.NAME AS AgencyName, s.SERVICESITEID AS ClinicId,
@@ -25,8 +26,8 @@ LEFT JOIN PREGNANCY p ON p.PREGNANCYID = (SELECT x.PREGNANCYID FROM PREGNANCY x 
 LEFT JOIN BFCOUNSELORCONTACT c ON c.BFCOUNSELORCONTACTID = (SELECT y.BFCOUNSELORCONTACTID FROM BFCOUNSELORCONTACT y
                                   WHERE y.STATEWICID = m.STATEWICID ORDER BY y.CONTACTDATE DESC LIMIT 1)
 LEFT JOIN BFCOUNSELOR b ON b.BFCOUNSELORID = c.BFCOUNSELORID
-WHERE m.AGENCYID = @agencyId
-  AND ',' || REPLACE(@clinicIdList, ' ', '') || ',' LIKE '%,' || m.SERVICESITEID || ',%'
+WHERE (IFNULL(@agencyId, '') = '' OR m.AGENCYID = @agencyId) AND (IFNULL(@granteeId, 0) = 0 OR EXISTS (SELECT 1 FROM GRANTEECLINIC gs WHERE gs.AGENCYID = m.AGENCYID AND gs.GRANTEEID = @granteeId))
+  AND (IFNULL(@clinicIdList, '') = '' OR ',' || REPLACE(@clinicIdList, ' ', '') || ',' LIKE '%,' || m.SERVICESITEID || ',%')
   AND m.WICSTATUS = 'P' AND IFNULL(m.TERMINATED, 'N') <> 'Y'
   AND m.APPLICATIONDATE >= @startDate AND m.APPLICATIONDATE < @expireDate
   AND (@hasNoContacts = 0 OR c.CONTACTDATE IS NULL OR c.CONTACTDATE < IFNULL(p.PREGRCDDATE, m.APPLICATIONDATE))

@@ -4,7 +4,8 @@
 -- postpartum certifications (CERTCONTACT of WIC status 'B' breastfeeding or 'N' not breastfeeding) begun in the months
 -- @STARTDATE through @ENDDATE (CCYYMM), split by whether the woman was on WIC during the pregnancy (her postpartum
 -- period's ONWICDURINGPREGNANCY 'Y'), each count with its percentage of the clinic's total. @AGENCYID '*' takes every
--- agency (@REPORTBY 1 the user's agency, 2 statewide, 3 all agencies: the report groups).
+-- agency (@REPORTBY 1 the user's agency, 3 all agencies: the report groups; 2 statewide: one row of the state's totals,
+-- agency 'ZZZ').
 -- Parameters: @REPORTBY int, @AGENCYID varchar(3), @STARTDATE varchar(6), @ENDDATE varchar(6)
 SET NOCOUNT ON;
 SELECT x.AgencyID, x.Name, x.ClinicID, x.ClinicName, COUNT(*) AS TOTAL,
@@ -14,7 +15,8 @@ SELECT x.AgencyID, x.Name, x.ClinicID, x.ClinicName, COUNT(*) AS TOTAL,
        SUM(x.BN) AS BF_NonWIC, CAST(ROUND(100.0 * SUM(x.BN) / COUNT(*), 2) AS decimal(18,2)) AS BF_NonWICPct,
        SUM(x.NW + x.BW) AS WicTotal, CAST(ROUND(100.0 * SUM(x.NW + x.BW) / COUNT(*), 2) AS decimal(18,2)) AS WICTotalPct,
        SUM(x.NN + x.BN) AS NonWicTotal, CAST(ROUND(100.0 * SUM(x.NN + x.BN) / COUNT(*), 2) AS decimal(18,2)) AS NonWicTotalPct
-FROM (SELECT c.AGENCYID AS AgencyID, a.NAME AS Name, c.SERVICESITEID AS ClinicID, s.SERVICESITENAME AS ClinicName,
+FROM (SELECT CASE WHEN @REPORTBY = 2 THEN 'ZZZ' ELSE c.AGENCYID END AS AgencyID, CASE WHEN @REPORTBY = 2 THEN 'State' ELSE a.NAME END AS Name,
+             CASE WHEN @REPORTBY = 2 THEN '' ELSE c.SERVICESITEID END AS ClinicID, CASE WHEN @REPORTBY = 2 THEN '' ELSE s.SERVICESITENAME END AS ClinicName,
              CASE WHEN c.CERTWICSTATUS = 'N' AND p.ONWICDURINGPREGNANCY = 'Y' THEN 1 ELSE 0 END AS NW,
              CASE WHEN c.CERTWICSTATUS = 'N' AND IFNULL(p.ONWICDURINGPREGNANCY, 'N') <> 'Y' THEN 1 ELSE 0 END AS NN,
              CASE WHEN c.CERTWICSTATUS = 'B' AND p.ONWICDURINGPREGNANCY = 'Y' THEN 1 ELSE 0 END AS BW,

@@ -3,7 +3,7 @@
 -- frmIncomeEligibility): the participants (not terminated) by their household income of their latest income contact,
 -- as a percent of the poverty line (the fiscal year's income limit for the household size, INCOMEELIGIBILITYAMOUNT,
 -- being 185 percent of it): up to 100, 101-125, 126-175, 176-185, 186-250 and over 250 percent (P100 ... P250), for
--- each WIC status, by clinic (@REPORTBY 1), agency (2) or the state (3). "*" in a filter takes every value; the proof
+-- each WIC status, by clinic (@REPORTBY 1), agency (2), the state (3) or all three (4). "*" in a filter takes every value; the proof
 -- of income is that of one of the contact's income items.
 -- Parameters: @WICSTATUS varchar(1), @INCOMEPROOF varchar(1), @RACEETHNICITY varchar(3), @REPORTBY int, @CLINICID varchar(3), @AGENCYID varchar(3)
 SET NOCOUNT ON;
@@ -18,13 +18,15 @@ WITH incomes AS (
       AND (@AGENCYID = '*' OR m.AGENCYID = @AGENCYID) AND (@CLINICID = '*' OR m.SERVICESITEID = @CLINICID)
       AND (@WICSTATUS = '*' OR m.WICSTATUS = @WICSTATUS) AND (@RACEETHNICITY = '*' OR m.RACEETHNICITY = @RACEETHNICITY)
       AND (@INCOMEPROOF = '*' OR EXISTS (SELECT 1 FROM INCOMEITEM i WHERE i.STATEWICID = ic.STATEWICID
-                                          AND i.SCREENDATE = ic.SCREENDATE AND i.PROOFOFINCOME = @INCOMEPROOF)))
-SELECT CASE WHEN @REPORTBY IN (1, 2) THEN n.AGENCYID END AS AgencyID, CASE WHEN @REPORTBY IN (1, 2) THEN a.NAME END AS Name,
-       CASE WHEN @REPORTBY = 1 THEN n.SERVICESITEID END AS ClinicID, CASE WHEN @REPORTBY = 1 THEN s.SERVICESITENAME END AS ClinicName,
+                                          AND i.SCREENDATE = ic.SCREENDATE AND i.PROOFOFINCOME = @INCOMEPROOF))),
+     levels AS (SELECT 1 AS lvl UNION ALL SELECT 2 UNION ALL SELECT 3)
+SELECT CASE WHEN l.lvl IN (1, 2) THEN n.AGENCYID END AS AgencyID, CASE WHEN l.lvl IN (1, 2) THEN a.NAME END AS Name,
+       CASE WHEN l.lvl = 1 THEN n.SERVICESITEID END AS ClinicID, CASE WHEN l.lvl = 1 THEN s.SERVICESITENAME END AS ClinicName,
        n.WICSTATUS AS WICSTATUS, @RACEETHNICITY AS RACEETHNICITY, @INCOMEPROOF AS PROOFOFINCOME, w.Description AS DESCRIPTION,
        SUM(n.pct <= 100) AS P100, SUM(n.pct > 100 AND n.pct <= 125) AS P101, SUM(n.pct > 125 AND n.pct <= 175) AS P126,
        SUM(n.pct > 175 AND n.pct <= 185) AS P176, SUM(n.pct > 185 AND n.pct <= 250) AS P186, SUM(n.pct > 250) AS P250
 FROM incomes n
+JOIN levels l ON l.lvl = @REPORTBY OR @REPORTBY = 4
 JOIN AGENCY a ON a.AGENCYID = n.AGENCYID
 JOIN SERVICESITE s ON s.AGENCYID = n.AGENCYID AND s.SERVICESITEID = n.SERVICESITEID
 LEFT JOIN WICSTATUS w ON w.WICSTATUS = n.WICSTATUS
