@@ -95,6 +95,28 @@ Public Class BatchIssueJobTests
     End Sub
 
     ''' <summary>
+    ''' P12 Batch Issue Resolution of a breastfeeding woman whose infant is partially breastfed (POSTPARTUMINFANT amount
+    ''' '2'): the on-site issue (009 CheckProcess) issues her, so the validator finds her ready too.
+    ''' </summary>
+    <Fact>
+    Public Sub ABreastfeedingWomanWhoseInfantIsPartiallyBreastfedIsReadyForBatchIssue()
+        Dim firstOfMonth As New Date(Today.Year, Today.Month, 1)
+        AddHousehold("10000006")
+        AddMember("20000006", "10000006", "Fay", Today.AddYears(-30), "B", 6, firstOfMonth.AddMonths(6).AddDays(-1))
+        AddMember("20000007", "10000006", "Gus", Today.AddMonths(-2), "I")
+        Exec("INSERT INTO POSTPARTUM (POSTPARTUMID, STATEWICID, ACTDELIVDATE, CREATEUSERID, CREATEDTTM) VALUES (6, '20000006', '{0:yyyy-MM-dd}', 'setup', '{0:yyyy-MM-dd}')", Today.AddMonths(-2))
+        Exec("INSERT INTO POSTPARTUMINFANT (POSTPARTUMID, INFANTNUMBER, STATEWICID, CURRENTLYBREASTFED, AMOUNTBREASTFEEDING) VALUES (6, 1, '20000007', 'Y', '2')")
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, POSTPARTUMID, AGENCYID, SERVICESITEID, CERTWICSTATUS, PHYSICALLYPRESENT, HIGHRISK, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (6, '20000006', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '1', 6, '010', '011', 'B', 'Y', 'N', 'setup', '{0:yyyy-MM-dd}', 'N')", firstOfMonth, firstOfMonth.AddMonths(6).AddDays(-1))
+        Exec("INSERT INTO FOODPRESCRIPTION (STATEWICID, PRESCRIPTIONDATE, WICSTATUS, FOODPRESCRIPTIONTYPEID, UPDATERECORD, CREATEUSERID, CREATEDTTM) VALUES ('20000006', '{0:yyyy-MM-dd}', 'B', 1, 'N', 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
+        Exec("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, CREATEUSERID, CREATEDTTM) VALUES ('20000006', '{0:yyyy-MM-dd}', 101, 4, 'setup', '{0:yyyy-MM-dd}')", firstOfMonth)
+
+        Call New WIC.Windows.FoodInstruments.BenefitValidatorSp().UpdateBatchIssueResolution("010", "011", "10000006")
+        Dim listed = Instance.ParticipantServicesAgent().GetParticipantsForBatch("010", "011", Today.AddDays(30), 0, 100, "", "clinic1", 3, "", Today, "", "").MainDataSet.dtGetParticipantsForBatch
+
+        Assert.Equal("A", listed.FindByStateWicId("20000006").Ready)
+    End Sub
+
+    ''' <summary>
     ''' Batch Details and the void of checked benefits (030 frmBatchIssueHistoryDetail, frmBatchIssueVoid): the benefits a
     ''' batch issued are found by the batch (GetBatchIssueHistoryDetail, GetFoodInstrumentsInBatch by benefit id).
     ''' </summary>
