@@ -3,11 +3,12 @@
 -- the individual only) of a participant's income screening on the day of @SCREENDATE (055 ParticipantManager
 -- .GetAdjEligContactByStateWicIDandScreenDate, read into dsAdjEligibilityContact; SaveApplicant copies the
 -- household's items of today, except those for the individual only, to a new member). @STATEWICID may be left out:
--- then the items of every participant screened that day.
+-- then the items of every participant screened that day. @SCREENDATE may be left out (GetAdjEligContactByStateWicID):
+-- then the items of every screening.
 -- Parameters: @STATEWICID varchar(8), @SCREENDATE datetime
 SET NOCOUNT ON;
 SELECT STATEWICID, SCREENDATE, ADJUNCTIVEID, PROOFCODE, INDIVIDUALONLY, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM
 FROM IncomeContactAdjunctiveItem
 WHERE (@STATEWICID IS NULL OR STATEWICID = @STATEWICID)
-  AND DATEDIFF(day, SCREENDATE, @SCREENDATE) = 0
+  AND (@SCREENDATE IS NULL OR DATEDIFF(day, SCREENDATE, @SCREENDATE) = 0)
 ORDER BY STATEWICID, ADJUNCTIVEID;

@@ -25,6 +25,16 @@ Public Class IncomeEligibilityTests
         Assert.Null(limits.GetIncomeEligibilityAmount(5))
     End Sub
 
+    ''' <summary>062 modParticipant: a new member with no screening of her own, her adjunctive items copied from the household.</summary>
+    <Fact>
+    Public Sub AMemberWithNoScreeningWhoseAdjunctiveItemsWereCopiedIsAdjunctivelyEligible()
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO IncomeContactAdjunctiveItem (STATEWICID, SCREENDATE, ADJUNCTIVEID, PROOFCODE, INDIVIDUALONLY) VALUES ('30000002', '2026-02-10', 1, '1', 'N')")
+        Dim participant As New Participant()
+        participant.StateWicId = "30000002"
+
+        Assert.True(WIC.Windows.Participant.modParticipant.IsAdjunctivelyEligible(participant))
+    End Sub
+
     <Fact>
     Public Sub AScreeningCopiedFromACopyKeepsTheFirstScreenDate()
         Dim helper = mServer.NewHelper()
