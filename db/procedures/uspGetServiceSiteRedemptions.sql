@@ -22,7 +22,7 @@ LEFT JOIN MEMBER m ON m.STATEWICID = r.StateWicId
 LEFT JOIN FOODITEM f ON f.FOODITEMID = r.FoodItemId
 LEFT JOIN EBTFOODCATSUBCATEGORY c ON c.FOODCATEGORYCD = r.FoodItemCategory AND c.FOODSUBCATEGORYCD = r.FoodItemSubcategory
 LEFT JOIN AGENCY a ON a.AGENCYID = r.AgencyId
-LEFT JOIN SERVICESITE s ON s.SERVICESITEID = r.ServiceSiteId
+LEFT JOIN SERVICESITE s ON s.AGENCYID = r.AgencyId AND s.SERVICESITEID = r.ServiceSiteId
 WHERE r.CreateDtTm >= @BeginDate AND r.CreateDtTm < DATEADD(day, 1, @EndDate)
   AND (@HouseholdId IS NULL OR @HouseholdId = '' OR m.HOUSEHOLDID = @HouseholdId)
   AND (@IssuanceNumber IS NULL OR @IssuanceNumber = 0 OR r.IssuanceNumber = @IssuanceNumber)

@@ -24,6 +24,17 @@ Public Class ServiceSiteRedemptionJobTests
         Assert.Equal({"20000051 Ida set 51: 2 Infant formula, powder"}, listed.Select(Function(r) r.StateWicId & " " & r.RecipientFirstName & " set " & r.FoodInstrumentSetId & ": " & r.Quantity.ToString("0") & " " & r.FoodItemDescription))
         Assert.Empty(agent.GetServiceSiteRedemptions("", 0, "", "010", "012", Today, Today))
     End Sub
+
+    ''' <summary>A site whose id another agency's site also has: its redemption is listed once, under its own name.</summary>
+    <Fact>
+    Public Sub AnItemHandedOutAtASiteWhoseIdAnotherAgencyAlsoHasIsListedOnce()
+        Exec("INSERT INTO SERVICESITE (AGENCYID, SERVICESITEID, SERVICESITENAME) VALUES ('010', '019', 'West Clinic'), ('020', '019', 'East Clinic')")
+        Dim agent = WIC.ServiceAgents.Instance.FoodInstrumentServiceAgent()
+        agent.SaveServiceSiteRedemption(9052, 103, 203, "010", "019", 1D, 0D, "clinic1", "20000052", 6S, "Service Site Redemption")
+
+        Dim listed = agent.GetServiceSiteRedemptions("", 0, "", "010", "019", Today, Today).Cast(Of WIC.FoodInstruments.ServiceSiteRedemptionItem)()
+        Assert.Equal({"West Clinic"}, listed.Select(Function(r) r.ServiceSiteName))
+    End Sub
 End Class
 
 ''' <summary>
