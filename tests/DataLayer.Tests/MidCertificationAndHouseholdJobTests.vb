@@ -48,6 +48,19 @@ Public Class MidCertificationAndHouseholdJobTests
         Assert.Equal("clinic1", completed.CompletedUserID)
     End Sub
 
+    ''' <summary>045 frmCertifyApplicant's OK for an infant certified at two months (not within 30 days of her first birthday).</summary>
+    <Fact>
+    Public Sub AnInfantsAssessmentIsDueTheRulesMonthsAfterHerBirth()
+        AddHousehold("10000021")
+        AddMember("20000021", "10000021", "Ivy", Today.AddMonths(-2), "I", 920, Today.AddMonths(10))
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, AGENCYID, SERVICESITEID, CERTWICSTATUS, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (920, '20000021', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '1', '010', '011', 'I', 'setup', '{0:yyyy-MM-dd}', 'N')", Today, Today.AddMonths(10))
+        Dim agent = Instance.ParticipantServicesAgent()
+
+        agent.CreateMidCertificationRecord(920, 6, "clinic1", Now.ToString, "test", False)
+
+        Assert.Equal(Today.AddMonths(-2).AddMonths(6), agent.GetParticipant("20000021").MidCertificationAssessment.DueDate.Date)
+    End Sub
+
     <Fact>
     Public Sub TheOtherMembersAreOfferedWithTheirCertificationsDates()
         AddCertifiedChildWithAssessment("10000011", "20000011", 910)
