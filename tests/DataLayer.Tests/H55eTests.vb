@@ -24,4 +24,18 @@ Public Class H55eTests
         Assert.Equal(2, contact.QuestionCount)
         Assert.Equal("SA", contact.Question.QuestionType)
     End Sub
+
+    ''' <summary>A saved contact reopened (GetNutritionAssessmentContacts): its comment and short answer come with their ids.</summary>
+    <Fact>
+    Public Sub ASavedContactsCommentAndShortAnswerAreReadWithTheirIds()
+        Exec("INSERT INTO NutritionAssessmentContact (NutritionAssessmentContactID, StateWICID, ContactDate, RFAssigned) VALUES (5571, '20055071', '{0:yyyy-MM-dd}', 'N')", Today)
+        Exec("INSERT INTO NutritionAssessmentContactItem (NutritionAssessmentContactItemID, NutritionAssessmentContactID, InterviewAgencyID, InterviewID, InterviewQuestionID, InterviewShortAnswerID, InterviewCommentID) VALUES (5571, 5571, 1, 5501, 1, 5572, 5573)")
+        Exec("INSERT INTO InterviewShortAnswer (InterviewShortAnswerID, Description) VALUES (5572, 'three cups')")
+        Exec("INSERT INTO InterviewComment (InterviewCommentID, Description) VALUES (5573, 'eats well')")
+
+        Dim package = Instance.ParticipantServicesAgent().GetNutritionAssessmentContacts("20055071")
+
+        Assert.Equal({"5572 three cups"}, package.ShortAnswers.Cast(Of WIC.Common.InterviewShortAnswer)().Select(Function(a) a.ID & " " & a.Description))
+        Assert.Equal({"5573 eats well"}, package.Comments.Cast(Of WIC.Common.InterviewComment)().Select(Function(c) c.ID & " " & c.Description))
+    End Sub
 End Class
