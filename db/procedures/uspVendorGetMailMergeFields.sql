@@ -2,8 +2,13 @@
 -- The mail-merge fields a new letter template may hold (059 VendorManager.GetMailMergeFields: Create New Template, 064
 -- frmCreateNewTemplate): the first result names the data set and its table MailMergeFieldItem (@pDatasetName), as
 -- DBUtil.TransformDataSet reads it; the second holds each alias of MAILMERGEFIELDS as FieldName, in the group Vendor.
--- No signature or logo table is given (the window then lists none).
+-- Then, as @pTableNames names them, the signatures the user may use (UserSignature: all with @pCanUseOtherSignatures,
+-- else the user's own) and the active images and logos (VendorLogo).
 -- Parameters: @pUserID varchar(20), @pCanUseOtherSignatures bit, @pCanUseOwnSignature bit, @pCanUseImagesAndLogos bit, @pDatasetName varchar(128), @pTableNames varchar(1000)
 SET NOCOUNT ON;
-SELECT @pDatasetName AS DataSetName, 1 AS TableID, 'MailMergeFieldItem' AS TableName;
+SELECT @pDatasetName AS DataSetName, t.Position AS TableID, t.String AS TableName FROM dbo.SplitText(@pTableNames, ',') t;
 SELECT ALIAS AS FieldName, 'Vendor' AS GroupName FROM MAILMERGEFIELDS ORDER BY ALIAS;
+IF CHARINDEX('UserSignature', @pTableNames) > 0
+    SELECT USERID AS UserId FROM USERESIGN WHERE @pCanUseOtherSignatures = 1 OR UPPER(USERID) = UPPER(@pUserID) ORDER BY USERID;
+IF CHARINDEX('VendorLogo', @pTableNames) > 0
+    SELECT LOGOID, DESCRIPTION FROM VENDORLOGO WHERE ISACTIVE = 1 ORDER BY DESCRIPTION;

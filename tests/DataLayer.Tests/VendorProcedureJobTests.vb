@@ -1,0 +1,31 @@
+Imports WIC.ServiceAgents
+Imports WIC.Vendor
+
+''' <summary>
+''' Issue 113: the vendor procedures as their windows' agents call them online at the state office: Create New Template's
+''' fields (064 frmCreateNewTemplate), Manage Monitoring Visits' vendors (040), an Event Log sub-tab (036 ctlEventsTab),
+''' an event's attached documents (064 ctlDocumentScanning), the application's peer group step (064
+''' CtlPeerGroupSelection) and an event deleted from the Event Log.
+''' </summary>
+Public Class VendorProcedureJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Private ReadOnly mServices As WebServicesStandIn
+
+    Public Sub New(services As WebServicesStandIn)
+        mServices = services
+        mServices.WorkOnlineAs("clinic1", "Clinic123!")
+    End Sub
+
+    <Fact>
+    Public Sub ASavedSignatureAndLogoAreOfferedForANewTemplate()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO USERESIGN (USERID) VALUES ('clinic1')")
+        central.ExecuteNonQuery("INSERT INTO VENDORLOGO (LOGOID, DESCRIPTION, ISACTIVE) VALUES (1131, 'State seal', 1)")
+        Dim fields = Instance.VendorServicesAgent().GetMailMergeFields("clinic1", True, True, True)
+
+        Assert.Equal("clinic1", fields.Tables("UserSignature").Rows(0)("UserId"))
+        Assert.Contains("State seal", fields.Tables("VendorLogo").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DESCRIPTION"))))
+    End Sub
+
+End Class
