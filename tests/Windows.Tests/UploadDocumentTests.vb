@@ -6,17 +6,26 @@ Public Class UploadDocumentTests
 
     <Fact>
     Public Sub OkOnAMissingFileSaysSoAndKeepsThePathTyped()
-        Dim told As Integer, kept As String = Nothing
+        Dim told As Integer, kept As String = Nothing, seen As Form = Nothing, waited As New Diagnostics.Stopwatch()
         Using upload As New WIC.Windows.Vendor.frmUploadDocument(Nothing, "Upload Document", "help", "25000", "", 100000), user As New Timer With {.Interval = 300}
             Dim path As Control = upload.Controls.Find("txtPath", True)(0)
+            ' The user starts once the dialog is up (a tick before could close it unseen and leave the box up for ever).
             AddHandler upload.Shown, Sub()
                                          path.Text = "/tmp/no-such-lease.pdf"
                                          upload.BeginInvoke(New Action(AddressOf CType(upload.Controls.Find("btnOK", True)(0), Button).PerformClick))
+                                         waited.Start()
+                                         user.Start()
                                      End Sub
+            ' Any other form up is the box, whatever Mono names it: told once, closed by its first button; all closed after 15 s.
             AddHandler user.Tick, Sub()
-                                      Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name.Contains("MessageBox"))
-                                      If box IsNot Nothing Then
-                                          told += 1
+                                      Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot upload AndAlso f.Visible)
+                                      If waited.ElapsedMilliseconds > 15000 Then
+                                          user.Stop()
+                                          If box IsNot Nothing Then box.Close()
+                                          upload.Close()
+                                      ElseIf box IsNot Nothing Then
+                                          If box IsNot seen Then told += 1
+                                          seen = box
                                           box.Controls.OfType(Of Button)().First().PerformClick()
                                       ElseIf told > 0 OrElse Not upload.Visible Then
                                           If upload.Visible Then kept = path.Text
@@ -24,7 +33,6 @@ Public Class UploadDocumentTests
                                           upload.Close()
                                       End If
                                   End Sub
-            user.Start()
             upload.ShowDialog()
         End Using
         Assert.Equal(1, told)
