@@ -25,6 +25,16 @@ Public Class IncomeEligibilityTests
         Assert.Null(limits.GetIncomeEligibilityAmount(5))
     End Sub
 
+    ''' <summary>062 modParticipant: a new member with no screening of her own, her adjunctive items copied from the household.</summary>
+    <Fact>
+    Public Sub AMemberWithNoScreeningWhoseAdjunctiveItemsWereCopiedIsAdjunctivelyEligible()
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO IncomeContactAdjunctiveItem (STATEWICID, SCREENDATE, ADJUNCTIVEID, PROOFCODE, INDIVIDUALONLY) VALUES ('30000002', '2026-02-10', 1, '1', 'N')")
+        Dim participant As New Participant()
+        participant.StateWicId = "30000002"
+
+        Assert.True(WIC.Windows.Participant.modParticipant.IsAdjunctivelyEligible(participant))
+    End Sub
+
     <Fact>
     Public Sub AScreeningCopiedFromACopyKeepsTheFirstScreenDate()
         Dim helper = mServer.NewHelper()
@@ -39,6 +49,18 @@ Public Class IncomeEligibilityTests
         Call New ParticipantManager().SaveIncomeContact(copy, False)
 
         Assert.Equal(#1/5/2026#, CDate(helper.ExecuteScalar("SELECT ORIGINALSCREENDATE FROM INCOMECONTACT WHERE STATEWICID = '30000001' AND SCREENDATE = '2026-03-12'")))
+    End Sub
+
+    ''' <summary>Issue 110: Copy (062 frmIncomeCalculator) drops an inactive fixed programme by the id it collected as
+    ''' AdjunctiveEligibilty's member as text.</summary>
+    <Fact>
+    Public Sub CopyDropsAnInactiveFixedProgrammeByItsCollectedId()
+        Dim contact As New AdjunctiveEligibilityContact(New dsAdjEligibilityContact)
+        contact.AddAdjunctiveEligibilityContactRow("30000001", #2/10/2026#, 1, "1", "N", "clinic1")
+
+        contact.DeleteAdjunctiveEligibilityContactRow("30000001", "2/10/2026", WIC.Windows.Participant.AdjunctiveEligibilty.FoodStamps.ToString())
+
+        Assert.Equal(0, contact.DataSet.INCOMECONTACTADJUNCTIVEITEM.Rows.Count)
     End Sub
 
 End Class

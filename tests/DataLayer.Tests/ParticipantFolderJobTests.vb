@@ -188,6 +188,67 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({"Healthy eating"}, summary.PrtGeTopicListItems.Cast(Of PrtGeTopicListItem)().Select(Function(t) t.Description))
     End Sub
 
+    ''' <summary>The folder (011 frmParticipantFolder), not loaded, with this page and participant, as its methods reach them.</summary>
+    Private Function Folder(pageName As String, page As System.Windows.Forms.Control, participant As WIC.Participant.Participant) As Object
+        Dim folderType As Type = Reflection.Assembly.LoadFrom(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(ParticipantFolderJobTests).Assembly.Location), "ParticipantFolder.exe")).GetType("ParticipantFolder.frmParticipantFolder")
+        Dim result As Object = Runtime.Serialization.FormatterServices.GetUninitializedObject(folderType)
+        folderType.GetProperty(pageName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(result, page)
+        folderType.GetField("mParticipant", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(result, participant)
+        Return result
+    End Function
+
+    Private Sub Run(folder As Object, method As String)
+        folder.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(folder, Nothing)
+    End Sub
+
+    ''' <summary>Issue 109: HT/WT/Blood as the folder enables it for a completed certification (EnableHtWt) offers Add and Edit.</summary>
+    <Fact>
+    Public Sub TheHtWtBloodPageTheFolderEnablesOffersAddAndEdit()
+        Dim page As New WIC.Windows.Participant.ctlHtWtBlood()
+        Run(Folder("CtlHtWtBlood", page, Instance.ParticipantServicesAgent().GetParticipant("00000101")), "EnableHtWt")
+
+        Assert.Equal({True, True}, {page.AddButton.Enabled, page.EditButton.Enabled})
+    End Sub
+
+    ''' <summary>Issue 109: Food Prescription as the folder disables it (DisableFoodPrescription, then its list of every
+    ''' prescription) has Add and Edit greyed, and once the folder enables it (EnableFoodPrescription) Add on.</summary>
+    <Fact>
+    Public Sub TheFoodPrescriptionPageTheFolderDisablesIsGreyedAndOnceEnabledOffersAdd()
+        Dim participant = Instance.ParticipantServicesAgent().GetParticipant("00000101")
+        participant.FoodPrescriptions = New WIC.FoodInstruments.FoodPrescriptions()
+        participant.FoodPrescriptions.Add(New WIC.FoodInstruments.FoodPrescription() With {.PrescriptionDate = Today})
+        Dim page As New WIC.Windows.Participant.ctlFoodPrescription()
+        Dim pageFolder As Object = Folder("CtlFoodPrescription", page, participant)
+        Run(pageFolder, "DisableFoodPrescription")
+        page.ShowPreviousPrescriptions = True
+        Dim seen As New List(Of Boolean) From {page.AddButton.Enabled, page.Controls.Find("btnEdit", True).Single().Enabled}
+        Run(pageFolder, "EnableFoodPrescription")
+        seen.Add(page.AddButton.Enabled)
+
+        Assert.Equal({False, False, True}, seen)
+    End Sub
+
+    ''' <summary>Issue 109, Nutrition Assessment > Add Contact (062 frmInterviewAgencyContact, opened with the tab's mode): a new
+    ''' contact takes the certification's start date in the guided script only, as ctlInterviewAgencyTab.CertStartDate does.</summary>
+    <Fact>
+    Public Sub ANewContactTakesTheCertificationsStartDateInTheGuidedScriptOnly()
+        Dim seen As New List(Of Date)
+        Using clock As New System.Windows.Forms.Timer() With {.Interval = 500}
+            AddHandler clock.Tick, Sub() System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) Not TypeOf f Is WIC.Windows.Participant.frmInterviewAgencyContact).ToList().ForEach(Sub(f) f.Close())
+            clock.Start()
+            For Each mode In {WIC.Windows.Participant.ctlParticipantControlBase.ModeEnum.ParticipantFolder, WIC.Windows.Participant.ctlParticipantControlBase.ModeEnum.CertGuidedScript}
+                Dim participant = Instance.ParticipantServicesAgent().GetParticipant("00000101")
+                participant.Certification = New Certification() With {.StartDate = #12/1/2026#}
+                Using window As New WIC.Windows.Participant.frmInterviewAgencyContact(mode) With {.Participant = participant}
+                    window.Show()
+                    seen.Add(CType(window.GetType().GetField("mContact", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(window), NutritionAssessmentContactPackage).Contact.CertStartDate)
+                End Using
+            Next
+        End Using
+
+        Assert.Equal({Date.MinValue, #12/1/2026#}, seen)
+    End Sub
+
     ''' <summary>P2 Open Participant Folder (011 frmParticipantFolder): the shipped participants are loaded with their data
     ''' and their WIC category, which the folder's load shows in the participant list.</summary>
     <Fact>
