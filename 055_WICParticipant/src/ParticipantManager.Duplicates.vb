@@ -134,7 +134,7 @@ Partial Public Class ParticipantManager
     ''' </summary>
     Public Function GetDuplicateParticipantsByStateWicID(ByVal StateWicID As String) As dsuspGetPotentialDupliateParticipants
         Try
-            Using cmd As New SqlCommand("SELECT d.*, m.LASTNAME + ', ' + m.FIRSTNAME AS DisplayName2, m.AGENCYID AS CAgencyID, m.SERVICESITEID AS CServiceSiteID FROM DuplicateParticipants d LEFT JOIN MEMBER m ON m.STATEWICID = d.StateWICID2 WHERE d.StateWICID1 = @StateWicID OR d.StateWICID2 = @StateWicID")
+            Using cmd As New SqlCommand("SELECT d.*, CAST(m.LASTNAME + ', ' + m.FIRSTNAME AS varchar(50)) AS DisplayName2, m.AGENCYID AS CAgencyID, m.SERVICESITEID AS CServiceSiteID FROM DuplicateParticipants d LEFT JOIN MEMBER m ON m.STATEWICID = d.StateWICID2 WHERE d.StateWICID1 = @StateWicID OR d.StateWICID2 = @StateWicID")
                 cmd.Parameters.Add("@StateWicID", SqlDbType.VarChar, 8).Value = If(StateWicID, String.Empty)
                 Dim ds As DataSet = modSqlCommand.ExecuteDataSet(cmd, DBHelper)
                 If Not ds Is Nothing Then

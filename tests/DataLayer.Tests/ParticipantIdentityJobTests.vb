@@ -98,6 +98,8 @@ Public Class DuplicatesOnDemographicsJobTests
 
         Dim dr = Instance.ParticipantServicesAgent().GetDuplicateParticipantsByStateWicID("20000001").uspGetPotentialDupliateParticipants.Single()
         Assert.Equal("Lee, Anne 20000002 010 011", dr.DisplayName2 & " " & dr.StateWICID2 & " " & dr.CAgencyID & " " & dr.CServiceSiteID)
+        ' A participant in no pair: no row (the typed name column takes the empty answer).
+        Assert.Empty(Instance.ParticipantServicesAgent().GetDuplicateParticipantsByStateWicID("20000003").uspGetPotentialDupliateParticipants)
     End Sub
 
 End Class
