@@ -28,4 +28,13 @@ Public Class VendorProcedureJobTests
         Assert.Contains("State seal", fields.Tables("VendorLogo").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DESCRIPTION"))))
     End Sub
 
+    <Fact>
+    Public Sub MonitoringVisitVendorsCarryTheirAreasName()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDORGEOGRAPHICALAREA (AREAID, NAME, ACTIVE) VALUES (1131, 'North Hills', 'Y')")
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, AREAID) VALUES ('1131', 'Hill Grocery', '3', 1131)")
+
+        Assert.Equal("North Hills", Instance.VendorServicesAgent().GetVendorsForMonitoring().Vendors.Single(Function(v) v.VENDORID = "1131").AREANAME)
+    End Sub
+
 End Class
