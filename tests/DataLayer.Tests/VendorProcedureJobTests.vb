@@ -37,4 +37,14 @@ Public Class VendorProcedureJobTests
         Assert.Equal("North Hills", Instance.VendorServicesAgent().GetVendorsForMonitoring().Vendors.Single(Function(v) v.VENDORID = "1131").AREANAME)
     End Sub
 
+    <Fact>
+    Public Sub ATelephoneCallsCommentIsShownInItsEventLog()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (11321, '1132', '2026-12-01', 12)")
+        central.ExecuteNonQuery("INSERT INTO TELEPHONECALL (TELEPHONECALLID, VENDORID, CALLDATE, COMMENTS) VALUES (11321, '1132', '2026-12-01', 'Asked for forms')")
+        Dim log = Instance.VendorServicesAgent().GetEventsandActivities("1132", "12", "12", New Date(2026, 11, 1), New Date(2026, 12, 31))
+
+        Assert.Equal("Asked for forms", log.Tables(0).Rows(0)("Comments"))
+    End Sub
+
 End Class
