@@ -47,4 +47,15 @@ Public Class VendorProcedureJobTests
         Assert.Equal("Asked for forms", log.Tables(0).Rows(0)("Comments"))
     End Sub
 
+    <Fact>
+    Public Sub ADocumentAttachedOnAnEventIsListedUnderIt()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (11331, '1133', '2026-12-01', 12)")
+        central.ExecuteNonQuery("INSERT INTO FOLLOWUPACTIVITY (FOLLOWUPACTIVITYID, VENDORID, STARTDATE, TYPE) VALUES (11332, '1133', '2026-12-02', 57)")
+        central.ExecuteNonQuery("INSERT INTO EVENTRELATIONSHIP (EVENTID, FOLLOWUPACTIVITYID) VALUES (11331, 11332)")
+        central.ExecuteNonQuery("INSERT INTO VENDORIMAGE (VendorId, ADDEDDTTM, OCCURENCEID) VALUES ('1133', '2026-12-02 10:00:00', 11332)")
+
+        Assert.Equal(1, Instance.VendorServicesAgent().GetVendorImages("1133", "57", "11331").Count)
+    End Sub
+
 End Class
