@@ -59,3 +59,26 @@ Public Class VendorProcedureJobTests
     End Sub
 
 End Class
+
+''' <summary>The vendor application's peer group step (064 CtlPeerGroupSelection) through the agent offline.</summary>
+Public Class VendorPeerGroupProcedureJobTests
+    Implements IClassFixture(Of StandInServer)
+
+    Private ReadOnly mServer As StandInServer
+
+    Public Sub New(server As StandInServer)
+        mServer = server
+        mServer.UseAsLocalDatabase()
+    End Sub
+
+    <Fact>
+    Public Sub APeerGroupsVendorCountIsItsThirdColumn()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION) VALUES (113, 'Issue group')")
+        helper.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, PEERGROUP) VALUES ('1134', 'Group One', '3', 113), ('1135', 'Group Two', '3', 113)")
+        Dim groups = New VendorServicesAgent().GetPeerGroupMatchingPercentage(New Vendor_App With {.VendorId = "1134"}).Tables(0)
+
+        Assert.Equal(2, CInt(groups.Rows.Cast(Of DataRow)().Single(Function(r) CInt(r(0)) = 113).Item(2)))
+    End Sub
+
+End Class
