@@ -1,11 +1,10 @@
 -- DeleteCompletedCertificationStep: a stored procedure that the SQL Server stand-in (stubs/SqlServer) runs from this file.
--- Removes what a certification step done by hand (a follow-up activity of type CertificationStep) left behind when
--- the activity is deleted (059 VendorManager.DeleteCustomActivity, from the follow-up delete of VendorManagerBase):
--- its rows in VendorCompletedCertificationSteps and its CustomFollowupActivities row. @StepID narrows it to one
--- step; the caller always passes NULL, so the activity alone decides.
--- Parameters: @StepID int, @FollowupActivityID int
+-- Removes the completed certification steps of an event (@EventID) or a follow-up activity (@FollowupActivityID) being
+-- deleted (059 Vendor.BusinessManager.DeleteEventFollowup, VendorManager.DeleteCustomActivity), the other given NULL:
+-- its rows in VendorCompletedCertificationSteps and a follow-up's CustomFollowupActivities row.
+-- Parameters: @EventID int, @FollowupActivityID int
 SET NOCOUNT ON;
 DELETE FROM VendorCompletedCertificationSteps
-WHERE EventFollowupID = @FollowupActivityID AND IsFollowup = 'Y' AND (@StepID IS NULL OR StepID = @StepID);
+WHERE (EventFollowupID = @FollowupActivityID AND IsFollowup = 'Y') OR (EventFollowupID = @EventID AND IsFollowup = 'N');
 DELETE FROM CustomFollowupActivities
-WHERE FOLLOWUPACTIVITYID = @FollowupActivityID AND (@StepID IS NULL OR StepID = @StepID);
+WHERE FOLLOWUPACTIVITYID = @FollowupActivityID;

@@ -58,6 +58,16 @@ Public Class VendorProcedureJobTests
         Assert.Equal(1, Instance.VendorServicesAgent().GetVendorImages("1133", "57", "11331").Count)
     End Sub
 
+    <Fact>
+    Public Sub ADeletedEventsCompletedStepsAreGone()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (11361, '1136', '2026-12-01', 12)")
+        central.ExecuteNonQuery("INSERT INTO VendorCompletedCertificationSteps (VendorID, StepID, EventFollowupID, IsFollowup) VALUES ('1136', 1, 11361, 'N')")
+        Instance.VendorServicesAgent().DeleteEventFollowup(11361, True, True, 0)
+
+        Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VendorCompletedCertificationSteps WHERE VendorID = '1136'")))
+    End Sub
+
 End Class
 
 ''' <summary>The vendor application's peer group step (064 CtlPeerGroupSelection) through the agent offline.</summary>
