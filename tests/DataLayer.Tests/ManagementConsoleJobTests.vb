@@ -33,7 +33,7 @@ Public Class ManagementConsoleJobTests
         Dim sent As String = Nothing
         Call New Translator().toXML(profile, sent)
 
-        Assert.Equal("", ServiceInstance.SecurityServices().SaveUserProfile(sent))
+        Assert.False(CStr(ServiceInstance.SecurityServices().SaveUserProfile(sent)).StartsWith("<ERROR "))
         ' The user profile window opens the user with the assignment, which its OK saves back.
         Dim opened As New WIC.Security.UserProfile()
         Call New Translator().fromXML(ServiceInstance.SecurityServices().GetUserProfile("NURSE09"), CType(opened, BusinessObject))

@@ -91,4 +91,21 @@ Public Class WebServicesTests
         Assert.False(Instance.SystemServicesAgent.IsClinicOnline("010", "011"))
     End Sub
 
+    ''' <summary>Issue 114: a sign-on locked out online (031 Startup) saves the profile and reads the answer back as the
+    ''' profile (an empty answer gave "Root element is missing." in place of the lockout message).</summary>
+    <Fact>
+    Public Sub AProfileSavedLockedOutOnlineComesBackLocked()
+        Dim profile As New WIC.Security.UserProfile()
+        Call New Translator().fromXML(ServiceInstance.SecurityServices().GetUserProfile("aide01"), CType(profile, BusinessObject))
+        profile.IsLockedOut = True
+        profile.SetLockedOutDtTm = True
+        Dim sent As String = Nothing
+        Call New Translator().toXML(profile, sent)
+
+        Dim saved As New WIC.Security.UserProfile()
+        Call New Translator().fromXML(CStr(ServiceInstance.SecurityServices().SaveUserProfile(sent)), CType(saved, BusinessObject))
+
+        Assert.True(saved.IsLockedOut)
+    End Sub
+
 End Class

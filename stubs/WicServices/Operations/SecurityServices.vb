@@ -1,8 +1,8 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Operations.SecurityServices: the operations of SecurityServices whose callers read an answer that 056 SecurityManager
-' does not give, written from those callers: a user profile saved (065 frmUserProfile) or deleted (065 frmMain)
-' answers nothing, or the error as <ERROR Type="...">message</ERROR>; the security settings saved (065 frmSettings)
-' answer nothing, or the error's message.
+' does not give, written from those callers: a user profile saved (065 frmUserProfile, 031 Startup's online lockout)
+' answers the profile as the Translator's XML, deleted (065 frmMain) nothing, either one's error as
+' <ERROR Type="...">message</ERROR>; the security settings saved (065 frmSettings) answer nothing, or the error's message.
 
 Namespace Global.WicServicesStandIn.Operations
 
@@ -11,7 +11,9 @@ Namespace Global.WicServicesStandIn.Operations
         Public Function SaveUserProfile(ByVal userProfile As WIC.Security.UserProfile) As String
             Try
                 Call New WIC.Security.SecurityManager().SaveUserProfile(userProfile)
-                Return ""
+                Dim xml As String = Nothing
+                Call New DRALENIA.BPDS.DataAccess.Translator().toXML(userProfile, xml)
+                Return xml
             Catch ex As Exception
                 Return ErrorAnswer(ex)
             End Try
