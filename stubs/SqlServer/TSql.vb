@@ -1275,7 +1275,7 @@ Friend Module TSql
     ''' '2024-01-15', '2024/01/15 12:00:00 AM' as 053 mirrors a reference table) are brought to that form so that they compare as SQL Server compares dates.
     ''' </summary>
     Private ReadOnly DateLiteral As New System.Text.RegularExpressions.Regex(
-        "^'(\d{1,2}/\d{1,2}/\d{4}( \d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?( ?[AaPp][Mm])?)?|\d{4}-\d{2}-\d{2}([ T]\d{2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?|\d{4}/\d{2}/\d{2} \d{2}:\d{2}:\d{2} [AaPp][Mm])'$")
+        "^'(\d{1,2}/\d{1,2}/\d{4}( \d{1,2}:\d{2}(:\d{2})?(\.\d{1,7})?( ?[AaPp][Mm])?)?|\d{4}-\d{2}-\d{2}([ T]\d{2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?|\d{4}/\d{2}/\d{2} \d{2}:\d{2}:\d{2} [AaPp][Mm])'$")
 
     ''' <summary>A date that the code sends as a text parameter, brought to that form as a literal is.</summary>
     Public Function NormalizeDateText(ByVal s As String) As String
@@ -1337,7 +1337,10 @@ Friend Module TSql
     Private Function NormalizeDateLiteral(ByVal s As String) As String
         If s.Length < 10 OrElse s.Length > 30 OrElse Not DateLiteral.IsMatch(s) Then Return s
         Dim d As Date
-        If Date.TryParse(s.Substring(1, s.Length - 2), CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return "'" & SqlFunctions.FormatDate(d) & "'"
+        ' A time with its seconds left out before the fraction (022 EBTManageUtil's '12/19/2026 23:59.59') is read as SQL Server
+        ' reads hh:mm.fff, the seconds 00.
+        Dim text As String = System.Text.RegularExpressions.Regex.Replace(s.Substring(1, s.Length - 2), "( \d{1,2}:\d{2})\.", "$1:00.")
+        If Date.TryParse(text, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return "'" & SqlFunctions.FormatDate(d) & "'"
         Return s
     End Function
 

@@ -108,4 +108,21 @@ Public Class WebServicesTests
         Assert.True(saved.IsLockedOut)
     End Sub
 
+    ''' <summary>Issue 114: Y4 EBT management's QUALATIA Return File Service log (007 frmEBTManagementUtil) lists a row of
+    ''' that process from SCHEDULEDJOBLOG, as the end-of-day log, and its Purge takes it away.</summary>
+    <Fact>
+    Public Sub AReturnFileServiceLogRowIsListedThenPurged()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO SCHEDULEDJOBLOG (LOGID, PROCESSID, LOGDTTM, LOGTEXT) VALUES (9114, 'QUALATIAReturnFileService', '" & Today.ToString("yyyy-MM-dd") & " 08:15', 'Return file read')")
+        Dim service = ServiceInstance.BatchProcessService()
+        Dim listed = Function()
+                         Dim data As New WIC.Utilities.dsEBTManageUtil()
+                         data.ReadXml(New IO.StringReader(service.GetQUALATIAReturnFileServiceData(Now, Now)))
+                         Return data.EBTEODLogData.Select(Function(r) r.Item("LogText").ToString()).ToArray()
+                     End Function
+
+        Assert.Equal({"Return file read"}, listed())
+        service.PurgeEBTReturnFileServiceLog(Now, Now)
+        Assert.Empty(listed())
+    End Sub
+
 End Class

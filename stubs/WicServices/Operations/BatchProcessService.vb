@@ -2,11 +2,12 @@
 ' Operations.BatchProcessService: the operations of BatchProcessService that no manager serves, written from their
 ' caller (007 frmEBTManagementUtil, Y4): the EBT connection settings (052 QUALATIAConnectionInfo over EBTCONNECTIONINFO
 ' and COMMREQUEST), the next number of an EBT batch file (052 QUALATIABatchFileSequenceNumber over
-' EBTBATCHTRANSACTIONLOG), and the EBT processor's data files and logs, which this machine cannot reach: those
+' EBTBATCHTRANSACTIONLOG), and the EBT processor's data files and its batch file recovery, which this machine cannot reach: those
 ' operations answer that the processor is not available. The conflict check of the scheduling windows (039 J1-J3)
 ' reads its answer as the Translator's XML even when no conflicting process runs. The bank payment file import of the
-' bank exceptions window (061 frmProcessBankingFile, Fm5) answers its message and message box style; the batch file logs
-' and end-of-day logs of the EBT window are read from the central database.
+' bank exceptions window (061 frmProcessBankingFile, Fm5) answers its message and message box style; the batch file logs,
+' end-of-day logs and Return File Service logs of the EBT window are read from the central database, the last purged
+' there (022 EBTManageUtil).
 
 Imports Ralrivel.PrineTix
 
@@ -46,8 +47,21 @@ Namespace Global.WicServicesStandIn.Operations
         ''' <summary>The end-of-day run's log messages in the dates given (SCHEDULEDJOBLOG, which 041 BatchProcessManager
         ''' writes under "WICEOD", the end-of-day process id the code names) as the window's EBTEODLogData reads them.</summary>
         Public Function GetEBTEODLogData(ByVal startDate As Date, ByVal endDate As Date) As String
-            Return ReadLog("SELECT LOGID AS LogID, PROCESSID AS ProcessID, LOGDTTM AS LogDttm, LOGTEXT AS LogText " &
-                "FROM SCHEDULEDJOBLOG WHERE PROCESSID = @key AND LOGDTTM >= @start AND LOGDTTM < @end ORDER BY LOGDTTM", "EBTEODLogData", "WICEOD", startDate, endDate)
+            Return ReadLog(ScheduledJobLog, "EBTEODLogData", "WICEOD", startDate, endDate)
+        End Function
+
+        Private Const ScheduledJobLog As String = "SELECT LOGID AS LogID, PROCESSID AS ProcessID, LOGDTTM AS LogDttm, LOGTEXT AS LogText " &
+            "FROM SCHEDULEDJOBLOG WHERE PROCESSID = @key AND LOGDTTM >= @start AND LOGDTTM < @end ORDER BY LOGDTTM"
+
+        ''' <summary>The QUALATIA Return File Service's log messages in the dates given (SCHEDULEDJOBLOG under
+        ''' "QUALATIAReturnFileService", the id 022 EBTManageUtil purges), read as the end-of-day log is.</summary>
+        Public Function GetQUALATIAReturnFileServiceData(ByVal startDate As Date, ByVal endDate As Date) As String
+            Return ReadLog(ScheduledJobLog, "EBTEODLogData", "QUALATIAReturnFileService", startDate, endDate)
+        End Function
+
+        Public Function PurgeEBTReturnFileServiceLog(ByVal startDate As Date, ByVal endDate As Date) As String
+            Call New WIC.Utilities.EBTManageUtil().PurgeQUALATIAReturnFileServiceLog(startDate, endDate)
+            Return String.Empty
         End Function
 
         Private Function ReadLog(ByVal sql As String, ByVal table As String, ByVal key As String, ByVal startDate As Date, ByVal endDate As Date) As String
@@ -100,14 +114,6 @@ Namespace Global.WicServicesStandIn.Operations
         End Function
 
         Public Function GetWICActivityData(ByVal ebtDataFileDate As Date) As String
-            Throw New InvalidOperationException(ProcessorUnavailable)
-        End Function
-
-        Public Function GetQUALATIAReturnFileServiceData(ByVal startDate As Date, ByVal endDate As Date) As String
-            Throw New InvalidOperationException(ProcessorUnavailable)
-        End Function
-
-        Public Function PurgeEBTReturnFileServiceLog(ByVal startDate As Date, ByVal endDate As Date) As String
             Throw New InvalidOperationException(ProcessorUnavailable)
         End Function
 
