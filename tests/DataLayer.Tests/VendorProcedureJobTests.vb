@@ -28,4 +28,67 @@ Public Class VendorProcedureJobTests
         Assert.Contains("State seal", fields.Tables("VendorLogo").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DESCRIPTION"))))
     End Sub
 
+    <Fact>
+    Public Sub MonitoringVisitVendorsCarryTheirAreasName()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDORGEOGRAPHICALAREA (AREAID, NAME, ACTIVE) VALUES (1131, 'North Hills', 'Y')")
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, AREAID) VALUES ('1131', 'Hill Grocery', '3', 1131)")
+
+        Assert.Equal("North Hills", Instance.VendorServicesAgent().GetVendorsForMonitoring().Vendors.Single(Function(v) v.VENDORID = "1131").AREANAME)
+    End Sub
+
+    <Fact>
+    Public Sub ATelephoneCallsCommentIsShownInItsEventLog()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (11321, '1132', '2026-12-01', 12)")
+        central.ExecuteNonQuery("INSERT INTO TELEPHONECALL (TELEPHONECALLID, VENDORID, CALLDATE, COMMENTS) VALUES (11321, '1132', '2026-12-01', 'Asked for forms')")
+        Dim log = Instance.VendorServicesAgent().GetEventsandActivities("1132", "12", "12", New Date(2026, 11, 1), New Date(2026, 12, 31))
+
+        Assert.Equal("Asked for forms", log.Tables(0).Rows(0)("Comments"))
+    End Sub
+
+    <Fact>
+    Public Sub ADocumentAttachedOnAnEventIsListedUnderIt()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (11331, '1133', '2026-12-01', 12)")
+        central.ExecuteNonQuery("INSERT INTO FOLLOWUPACTIVITY (FOLLOWUPACTIVITYID, VENDORID, STARTDATE, TYPE) VALUES (11332, '1133', '2026-12-02', 57)")
+        central.ExecuteNonQuery("INSERT INTO EVENTRELATIONSHIP (EVENTID, FOLLOWUPACTIVITYID) VALUES (11331, 11332)")
+        central.ExecuteNonQuery("INSERT INTO VENDORIMAGE (VendorId, ADDEDDTTM, OCCURENCEID) VALUES ('1133', '2026-12-02 10:00:00', 11332)")
+
+        Assert.Equal(1, Instance.VendorServicesAgent().GetVendorImages("1133", "57", "11331").Count)
+    End Sub
+
+    <Fact>
+    Public Sub ADeletedEventsCompletedStepsAreGone()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (11361, '1136', '2026-12-01', 12)")
+        central.ExecuteNonQuery("INSERT INTO VendorCompletedCertificationSteps (VendorID, StepID, EventFollowupID, IsFollowup) VALUES ('1136', 1, 11361, 'N')")
+        Instance.VendorServicesAgent().DeleteEventFollowup(11361, True, True, 0)
+
+        Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VendorCompletedCertificationSteps WHERE VendorID = '1136'")))
+    End Sub
+
+End Class
+
+''' <summary>The vendor application's peer group step (064 CtlPeerGroupSelection) through the agent offline.</summary>
+Public Class VendorPeerGroupProcedureJobTests
+    Implements IClassFixture(Of StandInServer)
+
+    Private ReadOnly mServer As StandInServer
+
+    Public Sub New(server As StandInServer)
+        mServer = server
+        mServer.UseAsLocalDatabase()
+    End Sub
+
+    <Fact>
+    Public Sub APeerGroupsVendorCountIsItsThirdColumn()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO PEERGROUP (PEERGROUP, DESCRIPTION) VALUES (113, 'Issue group')")
+        helper.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, PEERGROUP) VALUES ('1134', 'Group One', '3', 113), ('1135', 'Group Two', '3', 113)")
+        Dim groups = New VendorServicesAgent().GetPeerGroupMatchingPercentage(New Vendor_App With {.VendorId = "1134"}).Tables(0)
+
+        Assert.Equal(2, CInt(groups.Rows.Cast(Of DataRow)().Single(Function(r) CInt(r(0)) = 113).Item(2)))
+    End Sub
+
 End Class
