@@ -237,7 +237,8 @@ Public Class ParticipantFolderJobTests
             AddHandler clock.Tick, Sub() System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) Not TypeOf f Is WIC.Windows.Participant.frmInterviewAgencyContact).ToList().ForEach(Sub(f) f.Close())
             clock.Start()
             For Each mode In {WIC.Windows.Participant.ctlParticipantControlBase.ModeEnum.ParticipantFolder, WIC.Windows.Participant.ctlParticipantControlBase.ModeEnum.CertGuidedScript}
-                Dim participant = Instance.ParticipantServicesAgent().GetParticipant("00000101")
+                Exec("DELETE FROM NutritionAssessmentContact WHERE StateWICID = '00000102'")
+                Dim participant = Instance.ParticipantServicesAgent().GetParticipant("00000102")
                 participant.Certification = New Certification() With {.StartDate = #12/1/2026#}
                 Using window As New WIC.Windows.Participant.frmInterviewAgencyContact(mode) With {.Participant = participant}
                     window.Show()

@@ -118,9 +118,9 @@ Public Class ParticipantReportJobTests
 
     <Fact>
     Public Sub BreastfeedingDurationByStateAndByAgencyListsTheBreastfedInfant()
-        AddHousehold("10000081")
-        AddMember("20000081", "10000081", "Ivy", Today.AddMonths(-3), "I")
-        Exec("INSERT INTO CHILD (STATEWICID, EVERBREASTFED, CURRENTLYBREASTFED, BFINFORMATIONDATE) VALUES ('20000081', 'Y', 'Y', '{0:yyyy-MM-dd}')", Today)
+        AddHousehold("10000083")
+        AddMember("20000083", "10000083", "Ivy", Today.AddMonths(-3), "I")
+        Exec("INSERT INTO CHILD (STATEWICID, EVERBREASTFED, CURRENTLYBREASTFED, BFINFORMATIONDATE) VALUES ('20000083', 'Y', 'Y', '{0:yyyy-MM-dd}')", Today)
         For Each agencyId In {"", "010"}
             Dim ds As New WIC.Participant.dsBFDurationIsBF
             WIC.ServiceAgents.Instance.SystemServicesAgent.GetSprocDataSet(ds, "dbo.BFDurationIsBF", {
@@ -129,7 +129,7 @@ Public Class ParticipantReportJobTests
                 New String() {"@granteeId", CStr(SqlDbType.Int), "", "0"},
                 New String() {"@agencyId", CStr(SqlDbType.VarChar), "3", agencyId},
                 New String() {"@clinicKeyList", CStr(SqlDbType.VarChar), "8000", ""}})
-            Assert.Equal({"010:011"}, ds.Tables("Member").Rows.Cast(Of DataRow).Where(Function(r) CStr(r("StateWicId")) = "20000081").Select(Function(r) r("AgencyId") & ":" & r("ClinicId")))
+            Assert.Equal({"010:011"}, ds.Tables("Member").Rows.Cast(Of DataRow).Where(Function(r) CStr(r("StateWicId")) = "20000083").Select(Function(r) r("AgencyId") & ":" & r("ClinicId")))
         Next
     End Sub
 

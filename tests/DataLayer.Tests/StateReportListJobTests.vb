@@ -48,18 +48,18 @@ Public Class StateReportListJobTests
             MyBase.New(type, Nothing)
         End Sub
         Public Function Items() As String()
-            FromDate = New Date(2026, 12, 1)
-            ToDate = New Date(2026, 12, 31)
+            FromDate = New Date(2025, 12, 1)
+            ToDate = New Date(2025, 12, 31)
             Return GetReportData(Nothing).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Description"))).ToArray()
         End Function
     End Class
 
     <Fact>
     Public Sub TheSpecialFormulaExpirationReportListsTheFormulaAndTheNonFormulaReportTheOtherItem()
-        AddInfantAndChild(341)
+        AddInfantAndChild(361)
         Exec("INSERT INTO FOODITEM (FOODITEMID, BASEFOODCATEGORYID, DESCRIPTION, ACTIVE, REQUIRESMEDICALRX) VALUES (341, 'A', 'Soy formula', 'Y', 'Y'), (342, '1', 'Medical food', 'Y', 'Y')")
         Exec("INSERT INTO FOODITEMFORMULA (FOODITEMFORMULAID, FOODITEMID, FORMULATYPE) VALUES (341, 341, 'N')")
-        Exec("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, SPECIALRXSTART, SPECIALRXEND, PHYSICIANNAME) VALUES ('20000341', '2026-11-10', 341, 9, '2026-11-10', '2026-12-20', 'Dr Hale'), ('20000342', '2026-11-10', 342, 4, '2026-11-10', '2026-12-15', 'Dr Hale')")
+        Exec("INSERT INTO FOODPRESCRIPTIONITEM (STATEWICID, PRESCRIPTIONDATE, FOODITEMID, ITEMQUANTITY, SPECIALRXSTART, SPECIALRXEND, PHYSICIANNAME) VALUES ('20000361', '2025-11-10', 341, 9, '2025-11-10', '2025-12-20', 'Dr Hale'), ('20000362', '2025-11-10', 342, 4, '2025-11-10', '2025-12-15', 'Dr Hale')")
 
         Assert.Equal({"Soy formula"}, New ExpirationReport(CrystalReportTypeEnum.MedicalPrescriptionExpirationDate).Items().Where(Function(d) d = "Soy formula" OrElse d = "Medical food"))
         Assert.Equal({"Medical food"}, New ExpirationReport(CrystalReportTypeEnum.MedicalPrescriptionExpirationDateInState).Items().Where(Function(d) d = "Soy formula" OrElse d = "Medical food"))
