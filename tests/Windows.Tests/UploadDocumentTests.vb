@@ -7,6 +7,7 @@ Public Class UploadDocumentTests
     <Fact>
     Public Sub OkOnAMissingFileSaysSoAndKeepsThePathTyped()
         Dim told As Integer, kept As String = Nothing, seen As Form = Nothing, waited As New Diagnostics.Stopwatch()
+        Dim earlier = Application.OpenForms.Cast(Of Form)().ToList()
         Using upload As New WIC.Windows.Vendor.frmUploadDocument(Nothing, "Upload Document", "help", "25000", "", 100000), user As New Timer With {.Interval = 300}
             Dim path As Control = upload.Controls.Find("txtPath", True)(0)
             ' The user starts once the dialog is up (a tick before could close it unseen and leave the box up for ever).
@@ -16,9 +17,10 @@ Public Class UploadDocumentTests
                                          waited.Start()
                                          user.Start()
                                      End Sub
-            ' Any other form up is the box, whatever Mono names it: told once, closed by its first button; all closed after 15 s.
+            ' Any other form up that was not open before (another test's may be) is the box, whatever Mono names it: told once,
+            ' closed by its first button; all closed after 15 s.
             AddHandler user.Tick, Sub()
-                                      Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot upload AndAlso f.Visible)
+                                      Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot upload AndAlso f.Visible AndAlso Not earlier.Contains(f))
                                       If waited.ElapsedMilliseconds > 15000 Then
                                           user.Stop()
                                           If box IsNot Nothing Then box.Close()
