@@ -18,19 +18,18 @@ Public Class UploadDocumentTests
                                          user.Start()
                                      End Sub
             ' Any other form up that was not open before (another test's may be) is the box, whatever Mono names it: told once,
-            ' closed by its first button; all closed after 15 s.
+            ' closed by its first button. The dialog is closed once the box is gone, or after 60 s (the first tick can come
+            ' late, once the box is up).
             AddHandler user.Tick, Sub()
-                                      Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot upload AndAlso f.Visible AndAlso Not earlier.Contains(f))
-                                      If waited.ElapsedMilliseconds > 15000 Then
-                                          user.Stop()
-                                          If box IsNot Nothing Then box.Close()
-                                          upload.Close()
-                                      ElseIf box IsNot Nothing Then
+                                      Dim box = Application.OpenForms.Cast(Of Form)().Concat({Form.ActiveForm}).FirstOrDefault(Function(f) f IsNot Nothing AndAlso f IsNot upload AndAlso f.Visible AndAlso Not earlier.Contains(f))
+                                      Dim late As Boolean = waited.ElapsedMilliseconds > 60000
+                                      If box IsNot Nothing Then
                                           If box IsNot seen Then told += 1
                                           seen = box
                                           box.Controls.OfType(Of Button)().First().PerformClick()
-                                      ElseIf told > 0 OrElse Not upload.Visible Then
-                                          If upload.Visible Then kept = path.Text
+                                      End If
+                                      If late OrElse (box Is Nothing AndAlso (told > 0 OrElse Not upload.Visible)) Then
+                                          If upload.Visible AndAlso Not late Then kept = path.Text
                                           user.Stop()
                                           upload.Close()
                                       End If
