@@ -6,28 +6,37 @@ Public Class ModalCloseTests
 
     <Fact>
     Public Sub ADialogClosedByItsCancelButtonIsNotValidated()
-        Dim validated As Integer = 0
-        Using dialog As New DRALENIA.BPDS.Windows.Forms.Form(), box As New TextBox(), cancel As New Button(), clock As New Timer()
-            cancel.CausesValidation = False
-            cancel.DialogResult = DialogResult.Cancel
-            cancel.Top = 40
-            dialog.Controls.Add(box)
-            dialog.Controls.Add(cancel)
-            AddHandler box.Validating, Sub() validated += 1
-            AddHandler cancel.Click, Sub() dialog.Close()
-            AddHandler dialog.Shown, Sub()
-                                         box.Focus()
-                                         clock.Start()
-                                     End Sub
-            clock.Interval = 100
-            AddHandler clock.Tick, Sub()
-                                       clock.Stop()
-                                       cancel.PerformClick()
-                                   End Sub
-
-            Assert.Equal(DialogResult.Cancel, dialog.ShowDialog())
-            Assert.Equal(0, validated)
-        End Using
+        Dim validated As Integer = 0, result As DialogResult
+        ' On a thread of its own, as AnExitCalledFromTheClosingOfAWindowRaisesItsClosingOnce: a quit that another test's loop
+        ' left on the runner's thread ends no dialog here.
+        Dim program As New Threading.Thread(
+            Sub()
+                Using dialog As New DRALENIA.BPDS.Windows.Forms.Form(), box As New TextBox(), cancel As New Button(), clock As New Timer()
+                    cancel.CausesValidation = False
+                    cancel.DialogResult = DialogResult.Cancel
+                    cancel.Top = 40
+                    dialog.Controls.Add(box)
+                    dialog.Controls.Add(cancel)
+                    AddHandler box.Validating, Sub() validated += 1
+                    AddHandler cancel.Click, Sub() dialog.Close()
+                    AddHandler dialog.Shown, Sub()
+                                                 box.Focus()
+                                                 clock.Start()
+                                             End Sub
+                    clock.Interval = 100
+                    AddHandler clock.Tick, Sub()
+                                               clock.Stop()
+                                               cancel.PerformClick()
+                                           End Sub
+                    result = dialog.ShowDialog()
+                End Using
+            End Sub)
+        program.SetApartmentState(Threading.ApartmentState.STA)
+        program.IsBackground = True
+        program.Start()
+        Assert.True(program.Join(30000))
+        Assert.Equal(DialogResult.Cancel, result)
+        Assert.Equal(0, validated)
     End Sub
 
     ''' <summary>Issue 20: a folder closed validates its active control alone, as on Windows (Mono's close validated every
@@ -35,28 +44,35 @@ Public Class ModalCloseTests
     <Fact>
     Public Sub AFormClosedValidatesOnlyItsActiveControl()
         Dim validated As String = ""
-        Using folder As New DRALENIA.BPDS.Windows.Forms.Form(), active As New TextBox(), page As New Panel(), unloaded As New TextBox(), clock As New Timer()
-            page.Top = 40
-            page.Visible = False
-            page.Controls.Add(unloaded)
-            folder.Controls.Add(active)
-            folder.Controls.Add(page)
-            AddHandler active.Validating, Sub() validated &= "active "
-            AddHandler unloaded.Validating, Sub() validated &= "unloaded "
-            AddHandler folder.Shown, Sub()
-                                         active.Focus()
-                                         clock.Start()
-                                     End Sub
-            clock.Interval = 100
-            AddHandler clock.Tick, Sub()
-                                       clock.Stop()
-                                       folder.Close()
-                                   End Sub
-            AddHandler folder.FormClosed, Sub() Application.ExitThread()
-            folder.Show()
-            Application.Run()
-            Assert.Equal("active ", validated)
-        End Using
+        ' On a thread of its own, the folder its loop's main form (a loop of no form ends on a quit Mono sends to the thread
+        ' that first drew a window, which may be another).
+        Dim program As New Threading.Thread(
+            Sub()
+                Using folder As New DRALENIA.BPDS.Windows.Forms.Form(), active As New TextBox(), page As New Panel(), unloaded As New TextBox(), clock As New Timer()
+                    page.Top = 40
+                    page.Visible = False
+                    page.Controls.Add(unloaded)
+                    folder.Controls.Add(active)
+                    folder.Controls.Add(page)
+                    AddHandler active.Validating, Sub() validated &= "active "
+                    AddHandler unloaded.Validating, Sub() validated &= "unloaded "
+                    AddHandler folder.Shown, Sub()
+                                                 active.Focus()
+                                                 clock.Start()
+                                             End Sub
+                    clock.Interval = 100
+                    AddHandler clock.Tick, Sub()
+                                               clock.Stop()
+                                               folder.Close()
+                                           End Sub
+                    Application.Run(folder)
+                End Using
+            End Sub)
+        program.SetApartmentState(Threading.ApartmentState.STA)
+        program.IsBackground = True
+        program.Start()
+        Assert.True(program.Join(30000))
+        Assert.Equal("active ", validated)
     End Sub
 
     ''' <summary>Issue 44: a main window whose Closing calls Application.Exit (ParticipantList's CloseClinicApplication) closes:
