@@ -39,6 +39,12 @@ Public Class WebServicesTests
         Assert.Equal(HttpStatusCode.Unauthorized, CType(refused.Response, HttpWebResponse).StatusCode)
     End Sub
 
+    ''' <summary>Issue 121: online, the session manager counts a wrong password (the services' 401) toward the lockout.</summary>
+    <Fact>
+    Public Sub AWrongPasswordOnlineIsALoginsInvalidPassword()
+        Assert.Equal(WIC.Shared.Security.LoginResultType.InvalidPassword, WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123?").ResultType)
+    End Sub
+
     ''' <summary>Y2: a medical clinic added online comes back from the save with the id it was stored under.</summary>
     <Fact>
     Public Sub AMedicalClinicSavedOnlineComesBackWithItsId()

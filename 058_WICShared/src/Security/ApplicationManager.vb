@@ -148,7 +148,7 @@ Namespace Security
                         result.Message = "The User ID or Password is invalid."
                         result.Exception = webEx
                         Return result
-                    ElseIf webEx.Message.IndexOf("Unauthorized") >= 0 Then
+                    ElseIf webEx.Message.IndexOf("Unauthorized") >= 0 OrElse (TypeOf webEx.Response Is System.Net.HttpWebResponse AndAlso CType(webEx.Response, System.Net.HttpWebResponse).StatusCode = System.Net.HttpStatusCode.Unauthorized) Then
                         result.ResultType = LoginResultType.InvalidPassword
                         result.Message = "The User ID or Password is invalid."
                         result.Exception = webEx
