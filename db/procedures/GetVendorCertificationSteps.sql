@@ -9,7 +9,7 @@ SET NOCOUNT ON;
 SELECT s.StepID, s.Description, MIN(c.DateCompleted) AS DateCompleted
 FROM VendorCertificationSteps s
 LEFT JOIN VendorCompletedCertificationSteps c ON c.StepID = s.StepID AND c.VendorID = @VendorID
-     AND c.DateCompleted >= @StartDate AND (@EndDate IS NULL OR c.DateCompleted < DATEADD(day, 1, @EndDate))
+     AND c.DateCompleted >= @StartDate AND (@EndDate IS NULL OR DATEDIFF(day, c.DateCompleted, @EndDate) >= 0)
 GROUP BY s.StepID, s.Description, s.Active, s.Priority
 HAVING s.Active = 'Y' OR MIN(c.DateCompleted) IS NOT NULL
 ORDER BY s.Priority, s.StepID;

@@ -68,6 +68,18 @@ Public Class VendorProcedureJobTests
         Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VendorCompletedCertificationSteps WHERE VendorID = '1136'")))
     End Sub
 
+    ''' <summary>Issue 122: Event Log > Authorization of a vendor with no contract (036 ctlEvents sends Date.MaxValue as the
+    ''' end): the step it completed comes with its date, the tree's mark.</summary>
+    <Fact>
+    Public Sub AStepCompletedIsMarkedForAnOpenEndedRange()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VendorCertificationSteps (StepID, Active, EventTypeID, IsFollowup, Priority, Description) VALUES (1221, 'Y', 12, 'N', 1, 'Phone interview')")
+        central.ExecuteNonQuery("INSERT INTO VendorCompletedCertificationSteps (VendorID, StepID, EventFollowupID, IsFollowup, DateCompleted) VALUES ('1221', 1221, 12211, 'N', '2026-12-19')")
+        Dim steps = ServiceInstance.VendorServices().GetCompletedVendorCertificationSteps("1221", Date.MinValue, Date.MaxValue).Tables(0)
+
+        Assert.False(IsDBNull(steps.Rows.Cast(Of DataRow)().Single(Function(r) CInt(r(0)) = 1221)(2)))
+    End Sub
+
 End Class
 
 ''' <summary>The vendor application's peer group step (064 CtlPeerGroupSelection) through the agent offline.</summary>
