@@ -63,4 +63,20 @@ Public Class IncomeEligibilityTests
         Assert.Equal(0, contact.DataSet.INCOMECONTACTADJUNCTIVEITEM.Rows.Count)
     End Sub
 
+    ''' <summary>Issue 125: 062 ctlIncomeHistory asks for each member's adjunctive items by her State WIC ID.</summary>
+    <Fact>
+    Public Sub AMembersAdjunctiveItemsAreReadByHerWicIdThatIsNotTheHouseholds()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, WICSTATUS, LASTNAME, FIRSTNAME) VALUES ('30000003', '40000003', 'C', 'Lee', 'Mia')")
+        helper.ExecuteNonQuery("INSERT INTO IncomeContactAdjunctiveItem (STATEWICID, SCREENDATE, ADJUNCTIVEID, PROOFCODE, INDIVIDUALONLY) VALUES ('30000003', '2026-02-10', 1, '1', 'N')")
+
+        ' The programs run with the US regional settings (start.sh), as the manager reads an empty date.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Dim items = WIC.ServiceAgents.Instance.ParticipantServicesAgent().GetAdjEligContactByHouseholdId("30000003", Nothing)
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+
+        Assert.Equal("30000003", Assert.Single(items.INCOMECONTACTADJUNCTIVEITEM).STATEWICID)
+    End Sub
+
 End Class
