@@ -272,7 +272,7 @@ Public Class ctlIncomeHistory
                             Dim adjunctiveIdType As String = String.Empty
                             strAdjunID = mAdjunctiveEligibilty.GetAdjunctiveIDName(dsAdjEligItem.ADJUNCTIVEID)
                             adjunctiveIdType = mAdjunctiveEligibilty.GetAdjunctiveIDType(dsAdjEligItem.ADJUNCTIVEID)
-                            Dim proofCode As String = GetProofCode(adjunctiveIdType, dsAdjEligItem.PROOFCODE.Trim())
+                            Dim proofCode As String = GetProofCode(adjunctiveIdType, If(dsAdjEligItem.IsPROOFCODENull(), "", dsAdjEligItem.PROOFCODE.Trim()))
 
                             If dsAdjEligItem.INDIVIDUALONLY.Trim(" ") = "Y" Then 'Individual adjunctive eligibility
                                 ' Individual rows are listed only under the contact's own member.
