@@ -568,19 +568,19 @@ Public Class ctlInterviewAgencyTab
                 For Each drData In dtData.Rows
 
                     strKey = "" & drData(strColumnDisplayType)
-                    ' Embedded CR LF pairs become a single CR, so every line break counts as
+                    ' Embedded CR LF pairs become a single LF, so every line break counts as
                     ' one character in the TextLength offsets recorded for colouring.
-                    strValue = WIC.Common.Utilities.DisplayString("" & drData(strColumnDescription)).Replace(vbNewLine, vbCr)
+                    strValue = WIC.Common.Utilities.DisplayString("" & drData(strColumnDescription)).Replace(vbNewLine, vbLf)
 
                     If intBeforeAppendLenght > 0 Then
-                        rtbQuestionsAndAnswers.Text &= vbCr
+                        rtbQuestionsAndAnswers.Text &= vbLf
                         intBeforeAppendLenght = rtbQuestionsAndAnswers.TextLength
                     End If
 
                     ' A question row gets an extra empty line before it, except when it is the
                     ' first row.
                     If strKey = "Q" AndAlso intBeforeAppendLenght > 0 Then
-                        rtbQuestionsAndAnswers.Text &= vbCr
+                        rtbQuestionsAndAnswers.Text &= vbLf
                         intBeforeAppendLenght = rtbQuestionsAndAnswers.TextLength
                     End If
 
@@ -606,7 +606,7 @@ Public Class ctlInterviewAgencyTab
 
                 ' Colours are applied only after all text is in place, because each assignment
                 ' to Text replaces the content and drops earlier formatting. Each range
-                ' includes the row's prefix: rows "Q: Eat?" then "A: Yes" give "Q: Eat?" + CR
+                ' includes the row's prefix: rows "Q: Eat?" then "A: Yes" give "Q: Eat?" + LF
                 ' + "A: Yes" and a blue range of start 8, length 6.
                 For intCounter = 0 To lstIndexes.Count - 1
                     rtbQuestionsAndAnswers.SelectionStart = lstIndexes(intCounter)

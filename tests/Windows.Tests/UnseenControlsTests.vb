@@ -115,4 +115,19 @@ Public Class UnseenControlsTests
         Next
     End Sub
 
+    ''' <summary>Issue 126: Nutrition Assessment's Summary of Selected Contact (062 ctlInterviewAgencyTab.LoadContactText)
+    ''' puts each Q: and A: on a line of its own, answers blue (Mono's RichTextBox breaks no line on a lone CR).</summary>
+    <Fact>
+    Public Sub TheContactSummaryPutsEachQuestionAndAnswerOnALine()
+        Using tab As New WIC.Windows.Participant.ctlInterviewAgencyTab(), rows As New Data.DataTable()
+            rows.Columns.Add("DisplayType") : rows.Columns.Add("Description")
+            For Each row In {"Q|Eat?", "A|Cereal", "Q|Vitamin?", "A|Yes"} : rows.Rows.Add(row.Split("|"c)) : Next
+            tab.GetType().GetMethod("LoadContactText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tab, {rows})
+            Dim summary = DirectCast(tab.Controls.Find("rtbQuestionsAndAnswers", True).Single(), RichTextBox)
+            Assert.Equal({"Q: Eat?", "A: Cereal", "", "Q: Vitamin?", "A: Yes"}, summary.Lines)
+            summary.Select(summary.Text.IndexOf("A: Yes"), 6)
+            Assert.Equal(Drawing.Color.Blue.ToArgb(), summary.SelectionColor.ToArgb())
+        End Using
+    End Sub
+
 End Class
