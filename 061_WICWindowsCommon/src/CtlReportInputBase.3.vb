@@ -751,6 +751,9 @@ Partial Public Class CtlReportInputBase
                     ReferenceDictionary.ServiceSite.Load(lstClinic, Nothing)
                 End If
             End If
+            ' Under Mono the dialog is sized after this first filling, while the list is still 0 high: the list scrolls
+            ' its selected first clinic out of sight and keeps it so once grown. The list starts at its first clinic.
+            lstClinic.TopIndex = 0
         End If
 
     End Sub

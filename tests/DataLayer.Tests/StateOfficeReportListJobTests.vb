@@ -118,4 +118,28 @@ Public Class StateOfficeReportListJobTests
         Assert.Equal({"ZZZ:1:0"}, rows.Where(Function(r) CStr(r("Priority")) = "2").Select(Function(r) r("AgencyID") & ":" & r(MonthName(earlier.Month, True) & "Cnt") & ":" & r(MonthName(mMonth.Month, True) & "Cnt")))
     End Sub
 
+    ''' <summary>
+    ''' Breastfeeding Duration - Currently Breastfeeding (062 BfDurationIsBfInvoker) by clinic: the dialog opens with its
+    ''' Clinic(s) list showing from its first clinic, Central Clinic, the one it selects.
+    ''' </summary>
+    <Fact>
+    Public Sub TheBreastfeedingDurationDialogOpensShowingTheClinicItSelects()
+        Dim shown As String = Nothing
+        Dim ui As New Threading.Thread(
+            Sub()
+                Using dialog As New WIC.Windows.Common.frmReportDialogBase(New WIC.Windows.Participant.BfDurationIsBfInvoker(CType(Nothing, Drawing.Icon)))
+                    AddHandler dialog.Shown, Sub()
+                                                 Dim clinics = dialog.ctlReportInput.lstClinic
+                                                 shown = clinics.GetItemText(clinics.Items(clinics.TopIndex)) & ":" & String.Join(",", clinics.SelectedIndices.Cast(Of Integer))
+                                                 dialog.Close()
+                                             End Sub
+                    Windows.Forms.Application.Run(dialog)
+                End Using
+            End Sub) With {.IsBackground = True}
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        ui.Start()
+        Assert.True(ui.Join(60000))
+        Assert.Equal("011 - Central Clinic:0", shown)
+    End Sub
+
 End Class
