@@ -138,31 +138,37 @@ Public Class frmBatchIssueOptions
 
         ' A period with no FDTU gets a read-only text cell holding "" in place of its checkbox.
         ' The cascades and GetBatchList test Value.ToString <> "" to skip these cells. They also
-        ' depend on every check cell having a value, which this step and AddCheck ensure.
+        ' depend on every check cell having a value, which this step and AddCheck ensure. Mono's
+        ' cell setter inserts the new cell before the old one, which is then removed.
         For Each dgvr As DataGridViewRow In DGV.Rows
             'if in the list of food cycles selected there is no food instrument issued, remove the checkbox
             If dgvr.Cells(dgvCols.FDTU0) Is Nothing OrElse dgvr.Cells(dgvCols.FDTU0).Value = Date.MinValue Then
                 dgvr.Cells(dgvCols.Check0) = New DataGridViewTextBoxCell
+                If dgvr.Cells.Count > DGV.ColumnCount Then dgvr.Cells.RemoveAt(DGV.Columns(dgvCols.Check0).Index + 1)
                 dgvr.Cells(dgvCols.Check0).ReadOnly = True
                 dgvr.Cells(dgvCols.Check0).Value = ""
             End If
             If dgvr.Cells(dgvCols.FDTU1) Is Nothing OrElse dgvr.Cells(dgvCols.FDTU1).Value = Date.MinValue Then
                 dgvr.Cells(dgvCols.Check1) = New DataGridViewTextBoxCell
+                If dgvr.Cells.Count > DGV.ColumnCount Then dgvr.Cells.RemoveAt(DGV.Columns(dgvCols.Check1).Index + 1)
                 dgvr.Cells(dgvCols.Check1).ReadOnly = True
                 dgvr.Cells(dgvCols.Check1).Value = ""
             End If
             If dgvr.Cells(dgvCols.FDTU2) Is Nothing OrElse dgvr.Cells(dgvCols.FDTU2).Value = Date.MinValue Then
                 dgvr.Cells(dgvCols.Check2) = New DataGridViewTextBoxCell
+                If dgvr.Cells.Count > DGV.ColumnCount Then dgvr.Cells.RemoveAt(DGV.Columns(dgvCols.Check2).Index + 1)
                 dgvr.Cells(dgvCols.Check2).ReadOnly = True
                 dgvr.Cells(dgvCols.Check2).Value = ""
             End If
             If dgvr.Cells(dgvCols.FDTU3) Is Nothing OrElse dgvr.Cells(dgvCols.FDTU3).Value = Date.MinValue Then
                 dgvr.Cells(dgvCols.Check3) = New DataGridViewTextBoxCell
+                If dgvr.Cells.Count > DGV.ColumnCount Then dgvr.Cells.RemoveAt(DGV.Columns(dgvCols.Check3).Index + 1)
                 dgvr.Cells(dgvCols.Check3).ReadOnly = True
                 dgvr.Cells(dgvCols.Check3).Value = ""
             End If
             If dgvr.Cells(dgvCols.FDTU4) Is Nothing OrElse dgvr.Cells(dgvCols.FDTU4).Value = Date.MinValue Then
                 dgvr.Cells(dgvCols.Check4) = New DataGridViewTextBoxCell
+                If dgvr.Cells.Count > DGV.ColumnCount Then dgvr.Cells.RemoveAt(DGV.Columns(dgvCols.Check4).Index + 1)
                 dgvr.Cells(dgvCols.Check4).ReadOnly = True
                 dgvr.Cells(dgvCols.Check4).Value = ""
             End If

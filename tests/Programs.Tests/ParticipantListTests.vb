@@ -96,4 +96,30 @@ Public Class ParticipantListTests
         End Using
     End Sub
 
+    ''' <summary>Issue 120: a period without benefits gets a read-only empty text cell in its check box's place, the row's
+    ''' other cells staying in their columns (Mono's cell setter inserts), for two members with two and one periods.</summary>
+    <Fact>
+    Public Sub APeriodWithoutBenefitsLosesItsCheckBoxInPlace()
+        Dim dt As New WIC.Participant.ds_ParticipantsForBatchDisplay.PARTICIPANTSFORBATCHDataTable
+        Dim next1 = New Date(Today.Year, Today.Month, 1).AddMonths(1)
+        For Each id In {"20000120", "20000121"}
+            Dim r = dt.NewPARTICIPANTSFORBATCHRow()
+            r.STATEWICID = id : r.HOUSEHOLDID = "10000120" : r.FIRSTNAME = "A" : r.MIDDLEINITIAL = "" : r.LASTNAME = "B"
+            r.CATEGORY = "B" : r.ISBATCH = "Y" : r.ISSELECTED = True
+            r.FDTU2 = next1.ToString("yyyy-MM-dd") : r.LDTU2 = next1.AddMonths(1).AddDays(-1).ToString("yyyy-MM-dd")
+            If id = "20000120" Then r.FDTU3 = next1.AddMonths(1).ToString("yyyy-MM-dd") : r.LDTU3 = next1.AddMonths(2).AddDays(-1).ToString("yyyy-MM-dd")
+            dt.Rows.Add(r)
+        Next
+        Using form As New ParticipantList.frmBatchIssueOptions(dt, "010", "011")
+            form.AddRowsToGrid()
+            GetType(ParticipantList.frmBatchIssueOptions).GetMethod("HideCheckboxesForNonChecks", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, Nothing)
+
+            Dim grid = CType(form.Controls.Find("DGV", True)(0), System.Windows.Forms.DataGridView)
+            Assert.Equal({grid.ColumnCount, grid.ColumnCount}, {grid.Rows(0).Cells.Count, grid.Rows(1).Cells.Count})
+            Assert.IsType(Of System.Windows.Forms.DataGridViewCheckBoxCell)(grid.Rows(0).Cells("colCheck3"))
+            Dim empty = Assert.IsType(Of System.Windows.Forms.DataGridViewTextBoxCell)(grid.Rows(1).Cells("colCheck3"))
+            Assert.True(empty.ReadOnly AndAlso CStr(empty.Value) = "" AndAlso empty.ColumnIndex = grid.Columns("colCheck3").Index)
+            Assert.Equal(next1, grid.Rows(1).Cells("colFDTU2").Value)
+        End Using
+    End Sub
 End Class
