@@ -11060,9 +11060,9 @@ ALTER TABLE MEMBER ADD ONSITECLNID varchar(9) NULL;
 -- and on-site searches and SearchForDuplicates): one row per member with the household's address and authorized
 -- representative; issuance frequency and gender as their REFERENCEDICTIONARY descriptions (ISSUEFREQ, GENDER),
 -- the WIC status as its WICSTATUS description. The certification's dates are the member's (CERTSTARTDATE,
--- CERTIFICATIONDUEDATE; the prescreen puts the member's due date in the list item's CertEndDate); this database
--- has no certification, mid-certification or duplicate-investigation table, so CERTTERMREASON, MidCertDueDate,
--- MidCertCompleteDate and DuplicateOf are empty. Replaces the placeholder table of that name above.
+-- CERTIFICATIONDUEDATE; the prescreen puts the member's due date in the list item's CertEndDate); CERTTERMREASON,
+-- MidCertDueDate, MidCertCompleteDate and DuplicateOf as the definition further below gives them. Replaces the
+-- placeholder table of that name above.
 -- V_PARTICIPANT_WITH_APPTS (Mapping/participantlistitemwithapptsmapping.vb; ParticipantSearch.SearchDailyAppointments,
 -- which filters APPOINTMENTDATE to one day): the participant list's columns with each appointment of the member
 -- (APPOINTMENT by STATEWICID, or a household appointment without a member), its type (APPOINTMENTTYPE.DESCRIPTION),
@@ -11556,8 +11556,9 @@ LEFT JOIN FOODPRESCRIPTION rx ON rx.STATEWICID = s.STATEWICID AND rx.PRESCRIPTIO
 -- "ParticipantList (030)" block above, which took the certification's dates from MEMBER): the member's current
 -- certification is CERTCONTACT (055 Mapping/CertificationMapping.vb) by MEMBER.CERTIFICATIONID, which gives
 -- CERTTERMREASON, CERTEFFECTIVEDATE and CERTENDDATE; CERTSTARTDATE and CERTIFICATIONDUEDATE stay the member's.
--- This database has no mid-certification or duplicate-investigation table, so MidCertDueDate, MidCertCompleteDate
--- and DuplicateOf are empty.
+-- MidCertDueDate and MidCertCompleteDate are the DueDate and CompletedDate of that certification's newest
+-- mid-certification assessment (MIDCERTIFICATION, chosen as uspGetMidCertAssessment chooses it); DuplicateOf is the
+-- StateWICID1 of a pair resolved as duplicates (DuplicateParticipants IsDuplicate 'Y') whose StateWICID2 is the member.
 CREATE VIEW V_PARTICIPANT_LIST AS
 SELECT m.STATEWICID, m.HOUSEHOLDID, m.LASTNAME, m.FIRSTNAME, m.MIDDLEINITIAL, m.DATEOFBIRTH, m.SSN,
        m.TERMINATEDDATE, m.CERTSTARTDATE, m.CERTIFICATIONDUEDATE, m.TERMINATED, m.LASTCHECKLDTU,
@@ -11567,11 +11568,13 @@ SELECT m.STATEWICID, m.HOUSEHOLDID, m.LASTNAME, m.FIRSTNAME, m.MIDDLEINITIAL, m.
        m.RACEETHNICITY, m.MOTHERFIRSTNAME, m.MOTHERMIDDLEINITIAL, m.MOTHERLASTNAME,
        COALESCE(h.AUTHREPLASTNAME, '') AS AUTHREPLASTNAME, COALESCE(h.AUTHREPFIRSTNAME, '') AS AUTHREPFIRSTNAME,
        COALESCE(h.AUTHREPMIDDLEINITIAL, '') AS AUTHREPMIDDLEINITIAL, h.ADDRESS, COALESCE(m.EXTERNALID, '') AS EXTERNALID,
-       CAST(NULL AS datetime) AS MidCertDueDate, CAST(NULL AS datetime) AS MidCertCompleteDate, m.ONSITECLNID,
-       CAST(NULL AS varchar(8)) AS DuplicateOf
+       mc.DueDate AS MidCertDueDate, mc.CompletedDate AS MidCertCompleteDate, m.ONSITECLNID,
+       CAST((SELECT MIN(d.StateWICID1) FROM DuplicateParticipants d WHERE d.StateWICID2 = m.STATEWICID AND d.IsDuplicate = 'Y') AS varchar(8)) AS DuplicateOf
 FROM MEMBER m
 LEFT JOIN HOUSEHOLD h ON h.HOUSEHOLDID = m.HOUSEHOLDID
 LEFT JOIN CERTCONTACT c ON c.CERTIFICATIONID = m.CERTIFICATIONID
+LEFT JOIN MIDCERTIFICATION mc ON mc.MidCertificationID = (SELECT x.MidCertificationID FROM MIDCERTIFICATION x
+       WHERE x.CertificationID = m.CERTIFICATIONID ORDER BY x.DueDate DESC, x.MidCertificationID DESC LIMIT 1)
 LEFT JOIN REFERENCEDICTIONARY fq ON fq.CATEGORY = 'ISSUEFREQ' AND fq.EXTERNALID = m.ISSUANCEFREQUENCY
 LEFT JOIN REFERENCEDICTIONARY g ON g.CATEGORY = 'GENDER' AND g.EXTERNALID = m.GENDER
 LEFT JOIN WICSTATUS ws ON ws.WICSTATUS = m.WICSTATUS;

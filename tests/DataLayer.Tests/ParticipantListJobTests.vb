@@ -127,4 +127,21 @@ Public Class ParticipantListJobTests
         Assert.Equal(#6/1/2026#, Instance.ParticipantServicesAgent().GetCertEffectiveDateForPsuedoCert("90000021", Date.MinValue))
     End Sub
 
+    ''' <summary>Show Details and the duplicate notice (030 frmParticipantList.DisplayDetails, DisplayDuplicateMessage): the
+    ''' clinic search gives the current certification's mid-certification dates and whom a resolved pair makes her a duplicate of.</summary>
+    <Fact>
+    Public Sub TheListGivesTheMidCertificationDatesAndWhomAResolvedDuplicateDuplicates()
+        AddMember("90000031", "90000031", "Quill", "Ada", "06/15/1995", "C")
+        AddMember("90000032", "90000032", "Quill", "Ada", "06/15/1995", "C")
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("UPDATE MEMBER SET CERTIFICATIONID = 9031 WHERE STATEWICID = '90000031'")
+        helper.ExecuteNonQuery("INSERT INTO MIDCERTIFICATION (MidCertificationID, CertificationID, DueDate, CompletedDate) VALUES (9031, 9031, '2027-04-10', '2027-04-02')")
+        helper.ExecuteNonQuery("INSERT INTO DuplicateParticipants (DuplicateParticipantID, StateWICID1, StateWICID2, IsDuplicate) VALUES ('9000003190000032', '90000031', '90000032', 'Y')")
+
+        Dim items = Instance.ParticipantServicesAgent().SearchClinic("010", "011", "", "", "Quill", "Ada", "", "", "", "", "", "", "").Cast(Of ParticipantListItem)().OrderBy(Function(i) i.StateWicId).ToArray()
+
+        Assert.Equal({#4/10/2027#, #4/2/2027#}, {items(0).MidCertDueDate, items(0).MidCertCompleteDate})
+        Assert.Equal({"", "90000031"}, items.Select(Function(i) If(i.DuplicateOf, "")))
+    End Sub
+
 End Class
