@@ -10,14 +10,19 @@ INSERT INTO STATEPROFILE (STATECD, NAME, STATELOCATION, STATEAGENCYNAME) VALUES 
 
 INSERT INTO AGENCY (AGENCYID, NAME, ADDRESS, CITY, ZIPCODE, TELEPHONE, STATEWIDE, HIDDENAGENCY, STATECD) VALUES ('000', 'State Office', '1 State Street', 'Capital City', '99001', '5550100', 'Y', 'N', 'ZZ');
 INSERT INTO AGENCY (AGENCYID, NAME, ADDRESS, CITY, ZIPCODE, TELEPHONE, STATEWIDE, HIDDENAGENCY, STATECD) VALUES ('010', 'Central Agency', '10 Main Street', 'Capital City', '99002', '5550110', 'N', 'N', 'ZZ');
+-- Hidden agency and clinic 88 (location 4): 062 frmComparePotentialDuplicateParticipants moves the participant it labels a
+-- duplicate there, and the kept one's Demographics opens her folder read-only at it (011 Startup: the user's location).
+INSERT INTO AGENCY (AGENCYID, NAME, STATEWIDE, HIDDENAGENCY, STATECD) VALUES ('88', 'Duplicates', 'N', 'Y', 'ZZ');
 
 INSERT INTO SERVICESITE (AGENCYID, SERVICESITEID, COUNTYCD, SERVICESITENAME, ADDRESS, CITY, STATECD, ZIPCODE, TELEPHONE, CHECKEDOUT, CHECKOUTSTATUS, DEFAULTLANGUAGE, FOODDELIVERYSYSTEMCHECK, FOODDELIVERYSYSTEMVOUCHER, FOODDELIVERYSYSTEMDIRECTDIST, FOODDELIVERYSYSTEMEBT) VALUES ('000', '000', '001', 'State Office', '1 State Street', 'Capital City', 'ZZ', '99001', '5550100', 'N', 'N', '3', 'N', 'N', 'N', 'N');
 INSERT INTO SERVICESITE (AGENCYID, SERVICESITEID, COUNTYCD, SERVICESITENAME, ADDRESS, CITY, STATECD, ZIPCODE, TELEPHONE, CHECKEDOUT, CHECKOUTSTATUS, DEFAULTLANGUAGE, FOODDELIVERYSYSTEMCHECK, FOODDELIVERYSYSTEMVOUCHER, FOODDELIVERYSYSTEMDIRECTDIST, FOODDELIVERYSYSTEMEBT) VALUES ('010', '011', '001', 'Central Clinic', '12 Main Street', 'Capital City', 'ZZ', '99002', '5550111', 'N', 'N', '3', 'Y', 'N', 'N', 'N');
 INSERT INTO SERVICESITE (AGENCYID, SERVICESITEID, COUNTYCD, SERVICESITENAME, ADDRESS, CITY, STATECD, ZIPCODE, TELEPHONE, CHECKEDOUT, CHECKOUTSTATUS, CHECKOUTUSER, CHECKOUTDTTM, DEFAULTLANGUAGE, FOODDELIVERYSYSTEMCHECK, FOODDELIVERYSYSTEMVOUCHER, FOODDELIVERYSYSTEMDIRECTDIST, FOODDELIVERYSYSTEMEBT) VALUES ('010', '012', '001', 'North Clinic', '40 North Road', 'Capital City', 'ZZ', '99002', '5550112', 'Y', 'O', 'CLINIC1', '2026-03-02 08:04:00', '3', 'N', 'N', 'N', 'Y');
+INSERT INTO SERVICESITE (AGENCYID, SERVICESITEID, SERVICESITENAME, STATECD, CHECKEDOUT, CHECKOUTSTATUS, DEFAULTLANGUAGE, FOODDELIVERYSYSTEMCHECK, FOODDELIVERYSYSTEMVOUCHER, FOODDELIVERYSYSTEMDIRECTDIST, FOODDELIVERYSYSTEMEBT) VALUES ('88', '88', 'Duplicates', 'ZZ', 'N', 'N', '3', 'N', 'N', 'N', 'N');
 
 INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (1, '000', '000');
 INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (2, '011', '010');
 INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (3, '012', '010');
+INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (4, '88', '88');
 
 -- The clinics' local (MIMETO) server settings: each service site a MIMETO clinic, downloadable (a staffing assignment
 -- is made at a downloadable clinic's location), in the standard configuration group (047's default group 1: what a
@@ -85,6 +90,7 @@ INSERT INTO USERPROFILE (USERID, PASSWORD, FIRSTNAME, LASTNAME, MIDDLEINITIAL, I
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 1, 'clinic1');
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (1, 1, 'clinic1');
 INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (3, 1, 'clinic1');
+INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (4, 1, 'clinic1');
 
 -- FEATURE: every function the programs check (056 FeatureTypeEnum: menus, toolbar buttons, the system administration,
 -- management console, reference utility, vendor and financial functions), one row a feature number. OR IGNORE: a job's
@@ -1593,8 +1599,8 @@ INSERT INTO STATEINVOICEPROFILE (STATECD, SIGNATURENAME, SIGNATURETITLE, CONTACT
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Fund', 3);
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('REBATESUPPLIER', 1);
 -- The last location id handed out (GetNextValue 'Location'): an agency saved in its settings window gets its own
--- agency-level location after the three above.
-INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Location', 3);
+-- agency-level location after the four above.
+INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('Location', 4);
 -- The last key handed out (GetNextValue) of each other table whose rows ship above with their keys: an education
 -- topic's class type, a corporate parent, a permission ... added in the windows takes the next key after them.
 INSERT INTO SEQNUMBERS (KEYCODE, LASTNUMBERUSED) VALUES ('ClassType', 1), ('CorporateParent', 1), ('ComplaintType', 2), ('OtherOwnershipStructure', 1), ('VendorID', 104);

@@ -60,7 +60,7 @@ Public Class FrozenViewJobTests
         Call New WIC.Utilities.SystemManager().SaveServiceSite(New WIC.Utilities.ServiceSite With {.AgencyId = "010", .ServiceSiteId = "013", .Name = "East Clinic", .StateCode = "ZZ"})
 
         Dim security As New WIC.Security.SecurityManager()
-        Assert.Equal({"State Office", "Central Agency - Central Clinic", "Central Agency - North Clinic", "Central Agency - East Clinic"},
+        Assert.Equal({"State Office", "Central Agency - Central Clinic", "Central Agency - North Clinic", "Duplicates - Duplicates", "Central Agency - East Clinic"},
                      security.GetLocations("").Cast(Of WIC.Security.Location)().OrderBy(Function(l) l.LocationId).Select(Function(l) l.LocationName))
         Dim east = security.GetLocation("010", "013")
         Assert.Equal({"East Clinic", "True"}, {east.ClinicName.Trim(), east.LocationIsClinic.ToString()})

@@ -102,6 +102,25 @@ Public Class DuplicatesOnDemographicsJobTests
         Assert.Empty(Instance.ParticipantServicesAgent().GetDuplicateParticipantsByStateWicID("20000003").uspGetPotentialDupliateParticipants)
     End Sub
 
+    ''' <summary>Issue 123: the one Compare labels a duplicate is moved to agency and site 88, where View starts her folder
+    ''' (011 Startup: GetUserPermissions with the key's agency and site, then the clinic of that location).</summary>
+    <Fact>
+    Public Sub TheFolderOfAPairsDuplicateStartsAtLocation88()
+        AddHousehold("10000011")
+        AddMember("20000011", "10000011", "Ann", New Date(1995, 4, 12), "P")
+        AddMember("20000012", "10000011", "Anne", New Date(1995, 4, 12), "P")
+        Exec("INSERT INTO DuplicateParticipants (DuplicateParticipantID, StateWICID1, StateWICID2, PercentMatch, IsDuplicate) VALUES ('2000001120000012', '20000011', '20000012', 100, 'Y')")
+        Dim agent = Instance.ParticipantServicesAgent()
+        Dim ended = agent.GetParticipant("20000012")
+        ended.Member.AgencyId = "88" : ended.Member.ClinicId = "88" : ended.CompactData() : ended.Member.VerifyEnabled = False
+        agent.SaveParticipant(ended)
+
+        Dim key = agent.GetDuplicateParticipantsByStateWicID("20000011").uspGetPotentialDupliateParticipants.Single()
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions(key.CAgencyID, key.CServiceSiteID)
+        Dim at As WIC.Security.Location = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location
+        Assert.Equal("88 88 Duplicates", at.AgencyId & " " & at.ClinicId & " " & at.ClinicName.Trim())
+    End Sub
+
 End Class
 
 ''' <summary>P13 Duplicate participant investigation results (062 frmInvestigationResults by WIC ID, frmInvestigationResult:

@@ -48,7 +48,7 @@ Public Class RefUtilDeleteJobTests
             Assert.Equal({"Are you sure you want to delete the agency Hill Agency?", "Are you sure you want to delete the agency Lake Agency?"}, shown)
             Assert.Equal("State Office", CType(Member(form, "txtName"), TextBox).Text)
         End Using
-        Assert.Equal("000,010", mServices.NewCentralHelper().ExecuteScalar("SELECT GROUP_CONCAT(AGENCYID) FROM AGENCY"))
+        Assert.Equal("000,010,88", mServices.NewCentralHelper().ExecuteScalar("SELECT GROUP_CONCAT(AGENCYID) FROM AGENCY"))
     End Sub
 
     <Fact>
