@@ -111,7 +111,7 @@ Public Class AssignedCaseloadJobTests
 
         Dim clinics = New WIC.Participant.ParticipantManager().GetClinicCaseLoadListItems(String.Empty, String.Empty).Cast(Of ClinicCaseLoadListItem)().ToList()
 
-        Assert.Equal({"000", "011", "012"}, clinics.Select(Function(c) c.ServicesiteId).OrderBy(Function(s) s))
+        Assert.Equal({"000", "011", "012", "88"}, clinics.Select(Function(c) c.ServicesiteId).OrderBy(Function(s) s))
         Dim central = clinics.Single(Function(c) c.ServicesiteId = "011")
         Assert.Equal({300, 100, 200, 0}, {central.Totalassignedcaseload, central.Pregnantcaseload, central.Childcaseload, central.Infantcaseload})
     End Sub
