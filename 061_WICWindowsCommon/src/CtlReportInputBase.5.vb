@@ -181,7 +181,7 @@ Partial Public Class CtlReportInputBase
                 Dim buttons() As RadioButton = {rdoGeneric1, rdoGeneric2, rdoGeneric3}
                 For i As Integer = 0 To buttons.Length - 1
                     buttons(i).Visible = .GenericRadioButtons.Length > i + 1
-                    If buttons(i).Visible Then buttons(i).Text = .GenericRadioButtons(i + 1)
+                    If .GenericRadioButtons.Length > i + 1 Then buttons(i).Text = .GenericRadioButtons(i + 1)
                 Next
                 rdoGeneric1.Checked = True
             End If

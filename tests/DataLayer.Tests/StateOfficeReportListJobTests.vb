@@ -120,17 +120,19 @@ Public Class StateOfficeReportListJobTests
 
     ''' <summary>
     ''' Breastfeeding Duration - Currently Breastfeeding (062 BfDurationIsBfInvoker) by clinic: the dialog opens with its
-    ''' Clinic(s) list showing from its first clinic, Central Clinic, the one it selects.
+    ''' Clinic(s) list showing from its first clinic, Central Clinic, the one it selects, and its Report Content buttons
+    ''' captioned as the invoker names them.
     ''' </summary>
     <Fact>
-    Public Sub TheBreastfeedingDurationDialogOpensShowingTheClinicItSelects()
+    Public Sub TheBreastfeedingDurationDialogOpensShowingTheClinicItSelectsAndTheInvokersReportContent()
         Dim shown As String = Nothing
         Dim ui As New Threading.Thread(
             Sub()
                 Using dialog As New WIC.Windows.Common.frmReportDialogBase(New WIC.Windows.Participant.BfDurationIsBfInvoker(CType(Nothing, Drawing.Icon)))
                     AddHandler dialog.Shown, Sub()
                                                  Dim clinics = dialog.ctlReportInput.lstClinic
-                                                 shown = clinics.GetItemText(clinics.Items(clinics.TopIndex)) & ":" & String.Join(",", clinics.SelectedIndices.Cast(Of Integer))
+                                                 shown = clinics.GetItemText(clinics.Items(clinics.TopIndex)) & ":" & String.Join(",", clinics.SelectedIndices.Cast(Of Integer)) &
+                                                     ":" & dialog.ctlReportInput.Controls.Find("rdoGeneric1", True)(0).Text & "/" & dialog.ctlReportInput.Controls.Find("rdoGeneric2", True)(0).Text
                                                  dialog.Close()
                                              End Sub
                     Windows.Forms.Application.Run(dialog)
@@ -139,7 +141,7 @@ Public Class StateOfficeReportListJobTests
         ui.SetApartmentState(Threading.ApartmentState.STA)
         ui.Start()
         Assert.True(ui.Join(60000))
-        Assert.Equal("011 - Central Clinic:0", shown)
+        Assert.Equal("011 - Central Clinic:0:Standard/Healthy People Goals", shown)
     End Sub
 
 End Class
