@@ -58,7 +58,10 @@ namespace RALRIVEL.Patterns
         // Functions:
         public void AttachObserver(IObserver observer)
         {
-            mObservers.Add(observer);
+            lock (mObservers)
+            {
+                mObservers.Add(observer);
+            }
         }
 
         public void SendMessage(IMessage message)
@@ -67,8 +70,8 @@ namespace RALRIVEL.Patterns
             AsyncCallbackData userToken;
             ReceiveMessageEventHandler.ReceiveMessageDelegate eventHandler;
 
-            // Locking the shared list keeps AttachObserver-free iteration stable here, but
-            // AttachObserver itself does not take this lock.
+            // Locking the shared list keeps iteration stable here, as AttachObserver
+            // takes this same lock.
             lock (mObservers)
             {
                 foreach (IObserver observer in mObservers)
@@ -88,7 +91,14 @@ namespace RALRIVEL.Patterns
         public static void AsyncCallbackHandler(IAsyncResult result)
         {
             AsyncCallbackData data = (AsyncCallbackData)result.AsyncState;
-            data.RemoteAsyncDelegate.EndInvoke(result);
+            try
+            {
+                data.RemoteAsyncDelegate.EndInvoke(result);
+            }
+            catch (Exception)
+            {
+                // A failing or disconnected observer must not bring down the process.
+            }
         }
 
         /// <summary>
