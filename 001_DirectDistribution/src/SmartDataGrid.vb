@@ -60,7 +60,7 @@ Public Class SmartDataGrid
 #Region "Overriden methods/events"
     Private Sub SmartDataGrid_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles Me.InitializeLayout
 
-        Me.DisplayLayout.Bands(sender).Override.ExpansionIndicator = False
+        e.Layout.Bands(0).Override.ExpansionIndicator = False
         ' Extended select is set once on the layout-wide override, so every band gets it.
         If Me._selectionMode = SelectionMode.MultiSelect Then
             ' Override these, no need to define them at every band in the layout
