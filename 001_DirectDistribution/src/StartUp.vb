@@ -16,13 +16,15 @@ Public Class StartUp
     Private Shared mLogEntryId As Integer = 0
     Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
     Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Private Declare Function OpenIconNative Lib "user32" Alias "OpenIcon" (ByVal hwnd As IntPtr) As Integer
+    Private Declare Function SetForegroundWindowNative Lib "user32" Alias "SetForegroundWindow" (ByVal hwnd As IntPtr) As Integer
 
     ''' <summary>
     ''' Windows Forms needs a single-threaded apartment on the UI thread for dialogs and forms.
     ''' </summary>
     <STAThread()> _
     Shared Sub Main()
-        Dim lhWndtp As Long
+        Dim lhWndtp As IntPtr
         Dim Ret As Long
 
         Try
@@ -34,12 +36,12 @@ Public Class StartUp
             If UBound(proc) > 0 Then
                 For Each p As System.Diagnostics.Process In proc
                     If p.MainWindowTitle.Trim.Length > 0 Then
-                        lhWndtp = p.MainWindowHandle.ToInt32() 'get the window handle of your app 
+                        lhWndtp = p.MainWindowHandle 'get the window handle of your app 
                         Exit For
                     End If
                 Next
-                Ret = OpenIcon(lhWndtp)
-                Ret = SetForegroundWindow(lhWndtp)  'bring your app to the front 
+                Ret = OpenIconNative(lhWndtp)
+                Ret = SetForegroundWindowNative(lhWndtp)  'bring your app to the front 
                 Exit Try
             End If
 
