@@ -258,11 +258,11 @@ Public Class frmDistributeFoodItems
         dgDistributeFoods.CurrentCell = New DataGridCell(0, 0)
 
         For Each r As DataRow In mDataTable.Rows
-            ' These rows were rejected at edit time, so their units were never counted. They are
-            ' checked again against the available quantity now shown. If they fit, they are
-            ' counted here and their error is cleared.
+            ' These rows were rejected at edit time, so their change in units was never counted.
+            ' It is checked again against the available quantity now shown. If it fits, it is
+            ' counted here and the error is cleared.
             If r.HasErrors Then
-                If r("Units") * r(WICEquivalentPkgUnits_CN) > CType(lblAvailableValue.Text, Integer) Then
+                If (r("Units") - mDataTableCopy.Rows(row).Item(0)) * r(WICEquivalentPkgUnits_CN) > CType(lblAvailableValue.Text, Integer) Then
                     ' When nothing is left available, the message cites the list's initial
                     ' available quantity instead.
                     If CType(lblAvailableValue.Text, Integer) = 0 Then
@@ -279,8 +279,9 @@ Public Class frmDistributeFoodItems
                         column = 1
                     End If
                 Else
-                    mAvailableQty = mAvailableQty - (r("Units") * r(WICEquivalentPkgUnits_CN))
-                    mDistributedQty = mDistributedQty + (r("Units") * r(WICEquivalentPkgUnits_CN))
+                    mAvailableQty = mAvailableQty - ((r("Units") - mDataTableCopy.Rows(row).Item(0)) * r(WICEquivalentPkgUnits_CN))
+                    mDistributedQty = mDistributedQty + ((r("Units") - mDataTableCopy.Rows(row).Item(0)) * r(WICEquivalentPkgUnits_CN))
+                    mDataTableCopy.Rows(row).Item(0) = r("Units")
                     r.RowError = ""
                 End If
             End If
@@ -535,6 +536,7 @@ Public Class frmDistributeFoodItems
         aFrmViewDistributionHistory.DistributionItemID = RedeemGroceryList.DistributionItemID
         aFrmViewDistributionHistory.DistributionItemDesc = RedeemGroceryList.DistributionItemDesc
         aFrmViewDistributionHistory.ShowDialog()
+        aFrmViewDistributionHistory.Dispose()
     End Sub
 
     Private Sub dgDistributeFoods_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDistributeFoods.Enter
