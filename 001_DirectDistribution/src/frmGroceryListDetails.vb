@@ -165,9 +165,13 @@ Public Class frmGroceryListDetails
             tvViewDetails.ExpandAll()
             tvViewDetails.HideSelection = True
         Catch ex As Exception
-            ' The error is reported through the parent form rather than rethrown, so the form
-            ' still loads with a partial tree.
-            CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
+            ' The error is reported through the parent form, or this form when it has none,
+            ' rather than rethrown, so the form still loads with a partial tree.
+            If ParentForm Is Nothing Then
+                HandleException(ex, Me.Text)
+            Else
+                CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
+            End If
         Finally
             ltnOthers = Nothing
             ltnWIC = Nothing
