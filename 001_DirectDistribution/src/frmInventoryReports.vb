@@ -115,11 +115,11 @@ Public Class frmInventoryReports
                 Case Inventory.ReportType.InventoryBalances
                     Me.Text = "Inventory Balances"
                     ds = mInventoryManager.LoadCompleteInventory(mLocationID)
-                    ' Default range is the whole previous month. On the 15th, going back a month
-                    ' and then 14 days lands on the 1st. The end adds that month's day count minus
+                    ' Default range is the whole previous month. On the 15th, going back 14 days
+                    ' lands on the 1st, and then going back a month. The end adds that month's day count minus
                     ' 1, so a 30-day month ends on the 1st plus 29 days, the 30th.
-                    Dim startDate As Date = Date.Today.AddMonths(-1)
-                    startDate = startDate.AddDays(((Date.Today.Day * -1) + 1))
+                    Dim startDate As Date = Date.Today.AddDays(((Date.Today.Day * -1) + 1))
+                    startDate = startDate.AddMonths(-1)
                     uccStartDate.Value = startDate
                     uccEndDate.Value = startDate.AddDays((Date.DaysInMonth(startDate.Year, startDate.Month) - 1))
 
