@@ -107,7 +107,7 @@ Public Class frmLocation
                 vRules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, vResourceManager.GetString(10041D).Replace("{Control Label}", lblInventoryLocation.Text), String.Empty, CStr(cboInventoryLocation.Tag)))
             End If
         Else
-            If lblInventoryLocation.Text = String.Empty Then
+            If lblLocation.Text = String.Empty Then
                 vRules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, vResourceManager.GetString(10041D).Replace("{Control Label}", lblInventoryLocation.Text), String.Empty, CStr(lblInventoryLocation.Tag)))
             End If
         End If
