@@ -271,6 +271,25 @@ Public Class frmUpcPluSearch
     End Sub
 
     ''' <summary>
+    ''' Doubles single quotes and brackets the LIKE wildcard and bracket characters so the text
+    ''' is matched literally inside a filter pattern.
+    ''' </summary>
+    Private Function EscapeLikeValue(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In value
+            Select Case c
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
+
+    ''' <summary>
     ''' Only common mode requires a selected row. When a rule is broken, DialogResult is reset to
     ''' None so the dialog stays open, and the rules travel in the FormVerificationException.
     ''' </summary>
@@ -362,9 +381,12 @@ Public Class frmUpcPluSearch
                 Me.mSelectedDescription = CType(mDataRow, dsInventory.AllowableUPCsRow).UPCDESCRIPTION
             End If
 
-        Catch ex As Exception
+        Catch ex As DRALENIA.BPDS.FormVerificationException
             'don't use HandleException call .. throw FormVerificationException
-            Throw New DRALENIA.BPDS.FormVerificationException(mBrokenRules)
+            Throw
+        Catch ex As Exception
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
+            Throw
         End Try
 
     End Sub
@@ -416,7 +438,7 @@ Public Class frmUpcPluSearch
                         ' Single quotes are doubled so the text stays inside the filter literal.
                         ' For example, O'BRIEN becomes 'O''BRIEN'. An empty box leaves the filter
                         ' empty, which lists every row.
-                        mFilterString = "UPCCD LIKE '%" & umeUpcPluCode.Text.Replace("'", "''") & "%'"
+                        mFilterString = "UPCCD LIKE '%" & EscapeLikeValue(umeUpcPluCode.Text) & "%'"
                     End If
 
                     mSortString = "UPCCD ASC"
@@ -425,7 +447,7 @@ Public Class frmUpcPluSearch
                         ' In common mode one box serves every option. The radio labelled "UPC"
                         ' searches codes with PLUIND 'N', and the one relabelled "PLU" searches
                         ' codes with PLUIND 'Y'.
-                        mFilterString = "PLUIND ='N' and UPCCD LIKE '%" & tbxDescription.Text.Replace("'", "''") & "%'"
+                        mFilterString = "PLUIND ='N' and UPCCD LIKE '%" & EscapeLikeValue(tbxDescription.Text) & "%'"
                     End If
 
                     mSortString = "UPCCD ASC"
@@ -433,20 +455,20 @@ Public Class frmUpcPluSearch
             ElseIf radUnitOfMeasure.Checked = True Then
                 If Me.CommonInput = False Then
                     If tbxUnitOfMeasure.Text <> "" Then
-                        mFilterString = "UNITOFMEASURECD LIKE '%" & tbxUnitOfMeasure.Text.Replace("'", "''") & "%'"
+                        mFilterString = "UNITOFMEASURECD LIKE '%" & EscapeLikeValue(tbxUnitOfMeasure.Text) & "%'"
                     End If
 
                     mSortString = "UPCCD ASC"
                 Else
                     If tbxDescription.Text <> "" Then
-                        mFilterString = "PLUIND ='Y' and UPCCD LIKE '%" & tbxDescription.Text.Replace("'", "''") & "%'"
+                        mFilterString = "PLUIND ='Y' and UPCCD LIKE '%" & EscapeLikeValue(tbxDescription.Text) & "%'"
                     End If
 
                     mSortString = "UPCCD ASC"
                 End If
             ElseIf radDescription.Checked = True Then
                 If tbxDescription.Text <> "" Then
-                    mFilterString = "UPCDESCRIPTION LIKE '%" & tbxDescription.Text.Replace("'", "''") & "%'"
+                    mFilterString = "UPCDESCRIPTION LIKE '%" & EscapeLikeValue(tbxDescription.Text) & "%'"
                 End If
 
                 mSortString = "UPCDESCRIPTION ASC"
