@@ -101,6 +101,7 @@ Public Class SqlBuilder
                 sql.Append(s)
                 sql.Append(vbCrLf)
                 sqlparms.Append(", ")
+                s = Nothing
             End While
             builder.Append(sql.ToString)
             builder.Append(execTemplate.Replace("[Procedure]", Field.Generator.Function).Replace("[Parameters]", sqlparms.ToString).Replace("[Owner]", SchemaOwner))
@@ -140,10 +141,10 @@ Public Class SqlBuilder
             If Not m.Generator Is Nothing Then
                 sql.Append(t.Replace("[Parameter]", m.Generator.OutputPropertyName))
             ElseIf m.FieldType = FieldMapping.FieldTypeEnum.AutoIncrement Then
-                ' An identity column is read back from @@Identity under its column name. A
+                ' An identity column is read back from SCOPE_IDENTITY() under its column name. A
                 ' generator value comes back under its output name, for example "Select @ORDER_NO
-                ' as ORDER_NO, @@Identity as ID".
-                sql.Append(t.Replace("@[Parameter]", "@@Identity").Replace("[Parameter]", m.ColumnName))
+                ' as ORDER_NO, SCOPE_IDENTITY() as ID".
+                sql.Append(t.Replace("@[Parameter]", "SCOPE_IDENTITY()").Replace("[Parameter]", m.ColumnName))
             End If
         Next
         If sql.Length > 0 Then

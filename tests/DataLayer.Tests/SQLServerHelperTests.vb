@@ -90,4 +90,21 @@ Public Class SQLServerHelperTests
         Assert.Contains("(  City LIKE 'O''Fall%' ) OR (  ZIPCode = '62269' )", sql)
     End Sub
 
+    <Fact>
+    Public Sub AGeneratorWhoseOutputParameterComesFirstDeclaresItsVariableOnce()
+        Dim generator As New ValueGenerator()
+        generator.Function = "GetNextValue"
+        generator.OutputPropertyName = "AddressID"
+        generator.Parameters.Add("AddressID", "")
+        generator.Parameters.Add("KeyCode", "Address")
+        Dim mappings As New FieldMappings()
+        mappings.TableName = "Address"
+        mappings.Add(New FieldMapping("AddressID", "AddressID", True, "Int32", DataType.INT32, 0, generator))
+
+        Dim sql As String = DRALENIA.BPDS.DataAccess.SQLServer.SqlBuilder.BuildValueGenerators(mappings, "dbo")
+
+        Assert.Single(System.Text.RegularExpressions.Regex.Matches(sql, "Declare @AddressID"))
+        Assert.Contains("Exec dbo.GetNextValue @AddressID output, 'Address'", sql)
+    End Sub
+
 End Class
