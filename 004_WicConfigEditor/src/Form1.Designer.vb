@@ -234,7 +234,7 @@ Partial Class Form1
         Me.txtDBUserID.Name = "txtDBUserID"
         Me.txtDBUserID.Size = New System.Drawing.Size(328, 20)
         Me.txtDBUserID.TabIndex = 2
-        Me.txtDBUserID.UseSystemPasswordChar = True
+        Me.txtDBUserID.UseSystemPasswordChar = False
         '
         'txtDBPassword
         '
