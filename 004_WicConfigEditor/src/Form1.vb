@@ -69,6 +69,9 @@ Partial Class Form1
         If dlg.ShowDialog() = DialogResult.OK Then
             mFilename = dlg.FileName
             mSettings = SessionSettings.Load(mFilename)
+            If mSettings.WicServicesURL Is Nothing Then
+                mSettings.WicServicesURL = String.Empty
+            End If
             Me.Text = "WCE - " & mFilename
 
             ' The radio and checkbox are set before UpdateControls because it skips disabled
@@ -137,6 +140,8 @@ Partial Class Form1
         If dlg.ShowDialog() = DialogResult.OK Then
             If UpdateSettings() Then
                 mSettings.Save(dlg.FileName)
+                mFilename = dlg.FileName
+                UpdateFormText()
             End If
         End If
     End Sub
@@ -145,6 +150,7 @@ Partial Class Form1
         ' Enable/disable control groups
         If Me.rbConfigClient.Checked Then
             Me.grpSettingsClient.Enabled = True
+            Me.grpSettingsDatabase.Enabled = Me.chkIsOfflineCapable.Checked
             Me.lblDatabaseSettings.Text = "The following settings are used to designate the database to be used by the client while operating in offline mode."
         Else
             Me.grpSettingsClient.Enabled = False
@@ -213,9 +219,10 @@ Partial Class Form1
         ' ClearLRD runs before LocalDataPath takes the new text, so the folder cleared is the one
         ' already in the settings. The path is resolved against the executable's folder. For
         ' example, "..\Data\" beside a bin folder gives the sibling Data folder, and a rooted path
-        ' replaces the base. GetFiles throws if the folder does not exist.
+        ' replaces the base. A folder that does not exist has nothing to clear.
         dataPath = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location), Me.mSettings.LocalDataPath)
         dataPath = System.IO.Path.GetFullPath(dataPath)
+        If Not System.IO.Directory.Exists(dataPath) Then Return
         Dim files As String() = System.IO.Directory.GetFiles(dataPath, "*.xml")
 
         For Each xmlFile In files
@@ -348,7 +355,9 @@ Partial Class Form1
              cboDbServer.Text <> Me.cboDbServer.Tag Or _
              cboDbName.Text <> Me.cboDbName.Tag Or _
              txtDBUserID.Text <> Me.txtDBUserID.Tag Or _
-             txtDBPassword.Text <> Me.txtDBPassword.Tag
+             txtDBPassword.Text <> Me.txtDBPassword.Tag Or _
+             cboWebServicesProxy.Text <> Me.cboWebServicesProxy.Tag Or _
+             txtTimeOut.Text <> Me.txtTimeOut.Tag
     End Function
 
     Private Function IsValid() As Boolean
