@@ -375,6 +375,7 @@ Namespace WIC.Windows.Calendar
                         If oDueListReportForm.DialogResult = DialogResult.OK Then
                             oDueListReportForm.GenerateNoticeReport()
                         End If
+                        oDueListReportForm.Dispose()
                     End If
                 End If
                 ' btnOK has no DialogResult of its own, so this line is what closes the form.
