@@ -845,7 +845,7 @@ Public Class frmScheduleGroupClass
                     lParticipentScheduleListItemTime = CDate(WIC.Common.Utilities.ConvertStringToTime(lParticipantScheduleListItem.ScheduleTime))
                     lClassTime = CDate(WIC.Common.Utilities.ConvertStringToTime(lTime.Substring(0, 4)))
                     lClassEndTime = CDate(WIC.Common.Utilities.ConvertStringToTime(lNewClassTime.Substring(0, 4)))
-                    If lParticipentScheduleListItemTime >= lClassTime And lParticipentScheduleListItemTime.AddMinutes(lParticipantScheduleListItem.Duration) < lClassTime Then
+                    If lParticipentScheduleListItemTime <= lClassTime And lParticipentScheduleListItemTime.AddMinutes(lParticipantScheduleListItem.Duration) > lClassTime Then
                         lParticipentScheduleListItem = lParticipantScheduleListItem
                         lBooked = True
                         Exit For
@@ -1159,6 +1159,7 @@ Public Class frmScheduleGroupClass
                 Dim lfrmNGFD As New frmNotesForTheDay
                 lfrmNGFD.BusinessDay = lBusinessDay
                 lfrmNGFD.ShowDialog()
+                lfrmNGFD.Dispose()
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
