@@ -32,9 +32,9 @@ Namespace WIC.Windows.Calendar
         Public Sub New()
             MyBase.New("rptApptsForDate_TTX", "ScheduleListItem")
 
-            ' An upper bound of 11 gives twelve slots, 0 to 11. Adding a mapping at index 12 needs
+            ' An upper bound of 16 gives seventeen slots, 0 to 16. Adding a mapping at index 17 needs
             ' this bound raised, or it throws IndexOutOfRangeException.
-            Dim fieldMappings(11) As TTXFieldMapping
+            Dim fieldMappings(16) As TTXFieldMapping
             ' The names match on both sides.
             fieldMappings(0) = New TTXFieldMapping("Date", "Date")
             fieldMappings(1) = New TTXFieldMapping("Time", "Time")
@@ -46,11 +46,11 @@ Namespace WIC.Windows.Calendar
             fieldMappings(7) = New TTXFieldMapping("StateWicId", "StateWicId")
             fieldMappings(8) = New TTXFieldMapping("ClinicId", "ClinicId")
             fieldMappings(9) = New TTXFieldMapping("ClinicName", "ClinicName")
-            fieldMappings(9) = New TTXFieldMapping("Telephone", "Telephone")
-            fieldMappings(9) = New TTXFieldMapping("Comment", "Comment")
-            fieldMappings(9) = New TTXFieldMapping("AuthRepFirstName", "AuthRepFirstName")
-            fieldMappings(9) = New TTXFieldMapping("AuthRepMiddleName", "AuthRepMiddleName")
-            fieldMappings(9) = New TTXFieldMapping("AuthRepLastName", "AuthRepLastName")
+            fieldMappings(12) = New TTXFieldMapping("Telephone", "Telephone")
+            fieldMappings(13) = New TTXFieldMapping("Comment", "Comment")
+            fieldMappings(14) = New TTXFieldMapping("AuthRepFirstName", "AuthRepFirstName")
+            fieldMappings(15) = New TTXFieldMapping("AuthRepMiddleName", "AuthRepMiddleName")
+            fieldMappings(16) = New TTXFieldMapping("AuthRepLastName", "AuthRepLastName")
             fieldMappings(10) = New TTXFieldMapping("MemberName", "MemberName")
             fieldMappings(11) = New TTXFieldMapping("Wicstatuscode", "Wicstatuscode")
             Me.TTXFieldMappings = fieldMappings
