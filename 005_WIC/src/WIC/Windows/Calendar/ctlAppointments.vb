@@ -351,10 +351,10 @@ Public Class ctlAppointments
                     rescheduleAppointment.Mode = FormModeEnum.fmReschedule
                     rescheduleAppointment.HouseHoldId = appt.Householdid
                     'If this is a group class that's being rescheduled, we need to treat it differently
-                    If appt.GroupTopic.Equals(String.Empty) = False Then
-                        ' A non-empty GroupTopic marks a group class. String.Equals is called on
-                        ' GroupTopic, so Nothing there raises an error that goes to
-                        ' HandleException.
+                    If appt.GroupTopic <> "" Then
+                        ' A non-empty GroupTopic marks a group class. VB string <> treats
+                        ' Nothing as "", so a row with no GroupTopic is rescheduled as an
+                        ' appointment.
                         rescheduleAppointment.RescheduleAppointmentType = frmAppointmentsToSchedule.RescheduleTypeEnum.GroupClass
                         rescheduleAppointment.StateWicId = CType(Me.dgScheduleList.DataSource, WIC.Calendar.ScheduleListItems).Item(Me.dgScheduleList.CurrentRowIndex).StateWicId
                         Dim classScheds As New WIC.Calendar.ClassScheduleListItems
