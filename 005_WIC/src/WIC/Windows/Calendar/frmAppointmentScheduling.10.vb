@@ -336,6 +336,7 @@ Namespace WIC.Windows.Calendar
             ' plain Tab goes to the first case.
             Select Case e.KeyData
                 Case Keys.Right, Keys.Tab
+                    If Me.dgscheduleappts.ActiveCell Is Nothing Then Exit Select
                     intColId = Me.dgscheduleappts.ActiveCell.Column.Index + 1
                     ' Moves one column right, stopping at the last cell rather than wrapping to
                     ' the next row.
@@ -351,6 +352,7 @@ Namespace WIC.Windows.Calendar
                     ' not move focus out of the grid.
                     e.Handled = True
                 Case Keys.Left, Keys.Shift + Keys.Tab
+                    If Me.dgscheduleappts.ActiveCell Is Nothing Then Exit Select
                     intColId = Me.dgscheduleappts.ActiveCell.Column.Index - 1
                     ' Moves one column left, stopping at the first cell.
                     If intColId < 0 Then
@@ -408,7 +410,7 @@ Namespace WIC.Windows.Calendar
                 frmInitialContact.CallingForm = 2
                 ' A date is required in the initial contact form only when the member's status
                 ' code is "P".
-                If mMember.WicStatusCode = "P" Then
+                If Not mMember Is Nothing AndAlso mMember.WicStatusCode = "P" Then
                     frmInitialContact.IsDateRequired = True
                 Else
                     frmInitialContact.IsDateRequired = False
