@@ -237,18 +237,20 @@ Namespace WIC.Windows.Calendar
 #Region "Group Scheduled"
 
         ''' <summary>
-        ''' Returns True when a group item of this member covers the start or end time, and records
+        ''' Returns True when a group item of this member covers the start or end time or starts
+        ''' inside the slot, and records
         ''' that item's span. It returns False when nothing matches, since no value is assigned.
         ''' </summary>
         Private Function IsGroupScheduleAppointment(ByVal stateWicId As String, ByVal StartTime As String, ByVal EndTime As String) As Boolean
             For Each ScheduleListItem As ScheduleListItem In Me.mAppointmentInfo.ScheduleListItems
                 If ScheduleListItem.StateWicId = stateWicId Then
-                    ' And binds tighter than Or, so this reads as "the item covers the start" or
-                    ' "the item covers the end". An item covers a time from its start up to, but
+                    ' And binds tighter than Or, so this reads as "the item covers the start",
+                    ' "the item covers the end" or "the item starts inside the slot". An item
+                    ' covers a time from its start up to, but
                     ' not including, start plus duration. An item at 0900 lasting 30 minutes
                     ' covers 0915 but not 0930. Only the first four characters of StartTime and
                     ' EndTime are used, so shorter strings throw.
-                    If CDate(ConvertStringToTime(ScheduleListItem.Time)) <= CDate(ConvertStringToTime(StartTime.Substring(0, 4))) And CDate(ConvertStringToTime(ScheduleListItem.Time)).AddMinutes(ScheduleListItem.Duration) > CDate(ConvertStringToTime(StartTime.Substring(0, 4))) Or CDate(ConvertStringToTime(ScheduleListItem.Time)) <= CDate(ConvertStringToTime(EndTime.Substring(0, 4))) And CDate(ConvertStringToTime(ScheduleListItem.Time)).AddMinutes(ScheduleListItem.Duration) > CDate(ConvertStringToTime(EndTime.Substring(0, 4))) Then
+                    If CDate(ConvertStringToTime(ScheduleListItem.Time)) <= CDate(ConvertStringToTime(StartTime.Substring(0, 4))) And CDate(ConvertStringToTime(ScheduleListItem.Time)).AddMinutes(ScheduleListItem.Duration) > CDate(ConvertStringToTime(StartTime.Substring(0, 4))) Or CDate(ConvertStringToTime(ScheduleListItem.Time)) <= CDate(ConvertStringToTime(EndTime.Substring(0, 4))) And CDate(ConvertStringToTime(ScheduleListItem.Time)).AddMinutes(ScheduleListItem.Duration) > CDate(ConvertStringToTime(EndTime.Substring(0, 4))) Or CDate(ConvertStringToTime(ScheduleListItem.Time)) >= CDate(ConvertStringToTime(StartTime.Substring(0, 4))) And CDate(ConvertStringToTime(ScheduleListItem.Time)) < CDate(ConvertStringToTime(EndTime.Substring(0, 4))) Then
                         ' A non-group match does not stop the loop, so a later group item can
                         ' still return True.
                         If ScheduleListItem.GroupTopic = String.Empty Then
@@ -281,10 +283,10 @@ Namespace WIC.Windows.Calendar
                     ElseIf ScheduleListItem.StartTime >= StartTime And ScheduleListItem.EndTime <= EndTime Then
                         appointmentScheduled = True
                         Exit For
-                    ElseIf ScheduleListItem.StartTime >= StartTime And ScheduleListItem.EndTime >= EndTime Then
+                    ElseIf ScheduleListItem.StartTime >= StartTime And ScheduleListItem.StartTime < EndTime And ScheduleListItem.EndTime >= EndTime Then
                         appointmentScheduled = True
                         Exit For
-                    ElseIf ScheduleListItem.StartTime <= StartTime And ScheduleListItem.EndTime <= EndTime Then
+                    ElseIf ScheduleListItem.StartTime <= StartTime And ScheduleListItem.EndTime > StartTime And ScheduleListItem.EndTime <= EndTime Then
                         appointmentScheduled = True
                         Exit For
                     End If
