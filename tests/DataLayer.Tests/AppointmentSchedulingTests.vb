@@ -48,4 +48,29 @@ Public Class AppointmentSchedulingTests
         Assert.True(form.IsScheduled)
     End Sub
 
+    ''' <summary>The day's time rows (005 frmAppointmentScheduling.GetTimeSlice) run from opening to the last slice that starts
+    ''' before closing; when both bounds fall on the hour the closing slice is still added, for the callers drop it.</summary>
+    <Fact>
+    Public Sub AHalfHourOpeningWithAnHourlyViewGetsNoRowAfterClosing()
+        ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim clinic As New WIC.Security.Location
+        clinic.AgencyId = "010"
+        clinic.ClinicId = "011"
+        ApplicationManager.CurrentStaffMember = WIC.Security.StaffMemberFactory.Create(New AuthenticationManager().CurrentUser, New WIC.Security.Roles, clinic)
+        Dim form As New WIC.Windows.Calendar.frmAppointmentScheduling
+        ' The view is by the hour. Set on the field, so the combo's reload handler is not wired to it.
+        Dim hourly As New System.Windows.Forms.ComboBox
+        hourly.BindingContext = New System.Windows.Forms.BindingContext()
+        hourly.DataSource = New List(Of String) From {"60"}
+        form.GetType().GetField("_cboViewBy", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(form, hourly)
+
+        Dim slices As New ArrayList
+        form.GetTimeSlice("0830", "1700", 0, slices)
+        Assert.Equal({"0830", "0930", "1030", "1130", "1230", "1330", "1430", "1530", "1630"}, slices.Cast(Of String)())
+
+        slices.Clear()
+        form.GetTimeSlice("0800", "1700", 0, slices)
+        Assert.Equal({"1600", "1700"}, slices.Cast(Of String)().Skip(slices.Count - 2))
+    End Sub
+
 End Class

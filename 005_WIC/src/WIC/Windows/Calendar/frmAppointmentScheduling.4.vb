@@ -342,9 +342,12 @@ Partial Public Class frmAppointmentScheduling
             ' From here on, the interval comes from cboViewBy. The Frequency argument therefore
             ' only affects the first step.
             Frequency = cboViewBy.SelectedValue.ToString.Trim
-            ' The continue test compares HHMM values as plain integers, e.g. 0815 + 15 = 830
-            ' against 900.
-            If (CType(TimeIn24Hrs, Integer) + Frequency) < CType(EndTime, Integer) Then
+            ' The continue test compares clock times, e.g. 0815 plus 15 minutes gives 08:30,
+            ' against 09:00. A closing time on the hour is still added as a slice, because the
+            ' callers drop the last slice when both bounds fall on the hour.
+            Dim nextSlice As Date = CType(WIC.Common.Utilities.ConvertStringToTime(TimeIn24Hrs), Date).AddMinutes(Frequency)
+            Dim closing As Date = CType(WIC.Common.Utilities.ConvertStringToTime(EndTime), Date)
+            If nextSlice < closing Or (nextSlice = closing And closing.Minute = 0) Then
                 GetTimeSlice(nStartTime.Substring(0, 4), EndTime, Frequency, mTimeSlices, AmPm)
             End If
         End If
