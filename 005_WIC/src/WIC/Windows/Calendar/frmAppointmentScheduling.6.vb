@@ -112,8 +112,8 @@ Namespace WIC.Windows.Calendar
             Dim endTime As String = "0"
             Dim newColumn As DataColumn
 
-            ' When no business hours match, mTimeSlices keeps whatever the previous build left in
-            ' it.
+            ' When no business hours match, mTimeSlices is emptied so that no time rows are
+            ' shown.
             If mBusinessHours.Count > 0 Then ' If business hours are Present
                 For Each mBusinessHour In mBusinessHours
                     ' first time through the array is set
@@ -144,6 +144,8 @@ Namespace WIC.Windows.Calendar
                     mTimeSlices.RemoveAt(mTimeSlices.Count - 1)
                 End If
 
+            Else
+                mTimeSlices.Clear()
             End If 'End of BusinessHours check
 
             Try
