@@ -122,7 +122,7 @@ Partial Public Class frmAppointmentScheduling
                 Me.GetTimeSlice(_starttime, _endtime, 0, mTimeSlices, "AM")
                 ' When both bounds fall on the hour, the last slice built by GetTimeSlice is
                 ' dropped.
-                If _starttime.Substring(2, 2) = "00" And _endtime.Substring(2, 2) = "00" Then
+                If CType(_starttime, Integer) Mod 100 = 0 And CType(_endtime, Integer) Mod 100 = 0 Then
                     Me.mTimeSlices.RemoveAt(Me.mTimeSlices.Count - 1)
                 End If
 
