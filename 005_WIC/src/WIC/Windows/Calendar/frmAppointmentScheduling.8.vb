@@ -632,9 +632,9 @@ Partial Public Class frmAppointmentScheduling
 
             End If
 
-            ' The string is month/01/year, so CDate reads it according to the current culture's
-            ' date order.
-            UpdateCalendar(mAppointmentInfo.AppointmentMasters, CDate(Me.cboMonth.SelectedValue & "/" & "01/" & Me.cboYear.Text))
+            ' The first day of the chosen month is built from its year and month numbers, so the
+            ' current culture's date order does not matter.
+            If Not (mAppointmentInfo Is Nothing) Then UpdateCalendar(mAppointmentInfo.AppointmentMasters, New Date(CInt(Me.cboYear.Text), CInt(Me.cboMonth.SelectedValue), 1))
 
         Catch exp As Exception
             HandleException(exp, InitialWindowTitle)
