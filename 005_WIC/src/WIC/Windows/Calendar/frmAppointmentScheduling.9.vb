@@ -90,9 +90,9 @@ Partial Public Class frmAppointmentScheduling
                             ' by an empty group topic, the same marker used above for individual
                             ' appointments.
                             filters = New BPDS.DataAccess.Filters
-                            filters.Add(New BPDS.DataAccess.Filter("AppointmentResourceId", BPDS.DataAccess.OperatorType.EqualTo, activeClass.AppointmentResourceId), BPDS.DataAccess.ComparerType.Or)
-                            filters.Add(New BPDS.DataAccess.Filter("Date", BPDS.DataAccess.OperatorType.EqualTo, activeClass.Date), BPDS.DataAccess.ComparerType.Or)
-                            filters.Add(New BPDS.DataAccess.Filter("GroupTopic", BPDS.DataAccess.OperatorType.EqualTo, ""), BPDS.DataAccess.ComparerType.Or)
+                            filters.Add(New BPDS.DataAccess.Filter("AppointmentResourceId", BPDS.DataAccess.OperatorType.EqualTo, activeClass.AppointmentResourceId), BPDS.DataAccess.ComparerType.And)
+                            filters.Add(New BPDS.DataAccess.Filter("Date", BPDS.DataAccess.OperatorType.EqualTo, activeClass.Date), BPDS.DataAccess.ComparerType.And)
+                            filters.Add(New BPDS.DataAccess.Filter("GroupTopic", BPDS.DataAccess.OperatorType.EqualTo, ""), BPDS.DataAccess.ComparerType.And)
                             Dim scheduleItems As New ScheduleListItems
                             scheduleItems = CType(.ScheduleListItems.Search(filters), ScheduleListItems)
                             Dim classIds As String = ""
@@ -244,8 +244,8 @@ overlap_drill:
             filters = New BPDS.DataAccess.Filters
             ' Only an active resource with this id is returned; otherwise the result is an empty
             ' string.
-            filters.Add(New BPDS.DataAccess.Filter("AppointmentResourceId", BPDS.DataAccess.OperatorType.EqualTo, resourceId), BPDS.DataAccess.ComparerType.Or)
-            filters.Add(New BPDS.DataAccess.Filter("Active", BPDS.DataAccess.OperatorType.EqualTo, True), BPDS.DataAccess.ComparerType.Or)
+            filters.Add(New BPDS.DataAccess.Filter("AppointmentResourceId", BPDS.DataAccess.OperatorType.EqualTo, resourceId), BPDS.DataAccess.ComparerType.And)
+            filters.Add(New BPDS.DataAccess.Filter("Active", BPDS.DataAccess.OperatorType.EqualTo, True), BPDS.DataAccess.ComparerType.And)
             appointmentResources = CType(appointmentResources.Search(filters), AppointmentResources)
 
             If appointmentResources.Count > 0 Then
@@ -515,8 +515,8 @@ overlap_drill:
         If cboApptType.SelectedIndex <> -1 Then
             ' The default duration is keyed on both the appointment type and the selected clinic.
             Dim filters As New BPDS.DataAccess.Filters
-            filters.Add(New BPDS.DataAccess.Filter("AppointmentTypeId", BPDS.DataAccess.OperatorType.EqualTo, cboApptType.SelectedValue), BPDS.DataAccess.ComparerType.Or)
-            filters.Add(New BPDS.DataAccess.Filter("ClinicId", BPDS.DataAccess.OperatorType.EqualTo, cboClinic.SelectedValue), BPDS.DataAccess.ComparerType.Or)
+            filters.Add(New BPDS.DataAccess.Filter("AppointmentTypeId", BPDS.DataAccess.OperatorType.EqualTo, cboApptType.SelectedValue), BPDS.DataAccess.ComparerType.And)
+            filters.Add(New BPDS.DataAccess.Filter("ClinicId", BPDS.DataAccess.OperatorType.EqualTo, cboClinic.SelectedValue), BPDS.DataAccess.ComparerType.And)
             Dim defaultItems As New DefaultDurations
             defaultItems = CType(mDefaultDurations.Search(filters), DefaultDurations)
 
