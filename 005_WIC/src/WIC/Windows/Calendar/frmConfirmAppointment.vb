@@ -525,10 +525,13 @@ Namespace WIC.Windows.Calendar
                         frmGenerateAppointmentNotice.AppointmentRescheduleToClinic = Mid(lblToClinicVal.Text, 1, InStr(lblToClinicVal.Text, " - ", CompareMethod.Text) - 1)
                         frmGenerateAppointmentNotice.AppointmentListItems = noticeAppointmentListItems
                         frmGenerateAppointmentNotice.GenerateNoticeReport()
+                    Else
+                        frmGenerateAppointmentNotice.Dispose()
+                        Exit Sub
                     End If
+                    frmGenerateAppointmentNotice.Dispose()
                 Else
                     ' save the appointment because user dosen't want to generate appointment notice
-                    mCurrentAppointment.IsNoticeQueued = True
                     Dim rescheduledAppointment As AppointmentListItem = Instance.CalendarServicesAgent().SaveAppointment(mCurrentAppointment)
                     ' record task.AppointmentsGroupClasses : Appointments made by Pop-ups
                     Instance.SystemServicesAgent().RecordStaffTask(CStr(StaffTask.AppointmentsGroupClasses), 1)
@@ -559,9 +562,8 @@ Namespace WIC.Windows.Calendar
                                 .PendingCertificationID = currentParticipant.Member.PendingCertificationId
                                 .PreferredLanguage = GetListItemDescription(DictionaryCategoryEnum.Language, currentParticipant.Household.LanguagePreferenceCode, False)
                                 .ApplicationAreaCode = "15"
-                                If frmGTN.ShowDialog(Me) = DialogResult.OK Then
-                                    frmGTN.Dispose()
-                                End If
+                                frmGTN.ShowDialog(Me)
+                                frmGTN.Dispose()
                             End With
                         Else
                             MsgBox(terminationMessage, MsgBoxStyle.Exclamation, messageTitle)
@@ -698,15 +700,15 @@ NextDBRecord:
                     Return ResourceColumnNumber + 1
                 End If
             Catch ex As Exception
-                ' Indexing FoundOverlap past 5 raises an IndexOutOfRangeException whose message
-                ' contains this text, so a sixth or later column is treated as overbooking:
-                ' mOverBook is set and the column found so far is returned. Any other exception is
-                ' swallowed and the function returns 0.
-                If (InStr(ex.Message, "outside the bounds", CompareMethod.Text) > 0) Then
+                ' Indexing FoundOverlap past 5 raises an IndexOutOfRangeException, so a sixth or
+                ' later column is treated as overbooking: mOverBook is set and the column found
+                ' so far is returned. Any other exception is passed back to the caller.
+                If TypeOf ex Is IndexOutOfRangeException Then
                     mOverBook = True
                     IsScheduled = False
                     Return ResourceColumn
                 End If
+                Throw
             End Try
         End Function
 
