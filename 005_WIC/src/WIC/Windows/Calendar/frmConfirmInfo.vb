@@ -294,31 +294,27 @@ Public Class frmConfirmInfo
                 ' confirmation date.
                 If uccConfirmDate.Value Is System.DBNull.Value Then
                     lAppointment.ConfirmedDate = Date.MinValue
-                    mAppointmentListitem.ConfirmedDate = Date.MinValue
-                    mScheduleConfirmedDate = Date.MinValue
                 Else
                     lAppointment.ConfirmedDate = uccConfirmDate.Text
-                    mAppointmentListitem.ConfirmedDate = lAppointment.ConfirmedDate
-                    mScheduleConfirmedDate = uccConfirmDate.Text
                 End If
 
                 lAppointment.ConfirmedComment = txtComments.Text.Trim
                 ServiceAgents.Instance.CalendarServicesAgent().SaveAppointment(lAppointment)
+                mAppointmentListitem.ConfirmedDate = lAppointment.ConfirmedDate
+                mScheduleConfirmedDate = lAppointment.ConfirmedDate
             Else
                 Dim lClassEnrollment As ClassEnrollment
                 lClassEnrollment = ServiceAgents.Instance.CalendarServicesAgent().GetClassEnrollment(mAppointmentListitem.AppointmentId)
                 lClassEnrollment.IsConfirmed = chkConfirm.Checked
                 If uccConfirmDate.Value Is System.DBNull.Value Then
                     lClassEnrollment.ConfirmedDate = Date.MinValue
-                    mAppointmentListitem.ConfirmedDate = Date.MinValue
-                    mScheduleConfirmedDate = Date.MinValue
                 Else
                     lClassEnrollment.ConfirmedDate = uccConfirmDate.Text
-                    mAppointmentListitem.ConfirmedDate = lClassEnrollment.ConfirmedDate
-                    mScheduleConfirmedDate = uccConfirmDate.Text
                 End If
                 lClassEnrollment.ConfirmedComments = txtComments.Text.Trim
                 ServiceAgents.Instance.CalendarServicesAgent().SaveClassEnrollment(lClassEnrollment)
+                mAppointmentListitem.ConfirmedDate = lClassEnrollment.ConfirmedDate
+                mScheduleConfirmedDate = lClassEnrollment.ConfirmedDate
             End If
             ' The list item and the exposed properties are updated only after the save succeeds,
             ' because a failing save jumps straight to the Catch.
@@ -347,6 +343,7 @@ Public Class frmConfirmInfo
                 If appointmentNoticeForm.DialogResult = DialogResult.OK Then
                     appointmentNoticeForm.GenerateNoticeReport()
                 End If
+                appointmentNoticeForm.Dispose()
             End If
 
             ' This closes the modal dialog with OK, and it is reached only when every step above
