@@ -191,6 +191,7 @@ Public Class frmGenerateDocuments
         Try
             frmGenerateAppointmentNotice.AppointmentNoticeReportType = WIC.Windows.Calendar.AppointmentNoticeReportTypeEnum.Missed
             frmGenerateAppointmentNotice.ShowDialog()
+            frmGenerateAppointmentNotice.Dispose()
         Catch ex As Exception
             Throw ex
         End Try

@@ -287,6 +287,7 @@ Public Class frmFollowupInfo
                     'show the report.
                     .ShowDialog()
                 End With
+                aFrmGenerateAppointmentNotice.Dispose()
 
             End If
 

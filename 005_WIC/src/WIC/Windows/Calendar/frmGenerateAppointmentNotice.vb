@@ -700,7 +700,7 @@ Public Class frmGenerateAppointmentNotice
                 ' and trailing pipes.
                 For member = 0 To mAppointmentListItems.Count - 1
                     strStateWicId = CStr(mAppointmentListItems.Item(member).StateWicId)
-                    If tmpStateWID.IndexOf(strStateWicId) = -1 Then
+                    If tmpStateWID.IndexOf("|" + strStateWicId + "|") = -1 Then
                         memberCount.Add(strStateWicId, 1)
                         tmpStateWID = tmpStateWID + strStateWicId + "|"
                     Else
@@ -876,7 +876,6 @@ Public Class frmGenerateAppointmentNotice
             objReportEngine = Nothing
             printSettings = Nothing
 
-            Dispose()
         Catch ex As Exception
             ' Re-throw, do not handle exception at this level.
             Throw ex
