@@ -62,8 +62,8 @@ Public Class frmMarkApptKept
             End If
 
             apptDateTime.Append(" at ")
-            ' The time shown is the current clock time, not taken from mApptDate.
-            apptDateTime.Append(Format(Now, "HH:mm tt"))
+            ' The time shown is taken from mApptDate.
+            apptDateTime.Append(Format(mApptDate, "hh:mm tt"))
 
             lblAppTimeDate.Text = apptDateTime.ToString
 
