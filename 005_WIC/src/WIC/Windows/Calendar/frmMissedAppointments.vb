@@ -569,6 +569,7 @@ Public Class frmMissedAppointments
                     dgMissedAppointments.Refresh()
                 End If
             End With
+            mAppointmentFollowUp.Dispose()
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
@@ -627,6 +628,7 @@ Public Class frmMissedAppointments
                 .Text = FollowUpCommentsDialogText
                 .ShowDialog()
             End With
+            mComments.Dispose()
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
@@ -663,6 +665,7 @@ Public Class frmMissedAppointments
                 .WicCategories = GetWicCategories()
                 .ShowDialog()
             End With
+            mGenerateInitialCertification.Dispose()
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
