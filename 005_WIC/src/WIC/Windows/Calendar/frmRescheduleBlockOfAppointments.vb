@@ -132,8 +132,8 @@ Public Class frmRescheduleBlockOfAppointments
     Private Sub Verify()
         Dim mRules As Rules = New Rules
         Dim mResManager As WIC.Common.ResourceManager = New WIC.Common.ResourceManager
-        Dim mFromClinic As String = cboFromClinic.SelectedValue.ToString()
-        Dim mToClinic As String = cboToClinic.SelectedValue.ToString()
+        Dim mFromClinic As String = Convert.ToString(cboFromClinic.SelectedValue)
+        Dim mToClinic As String = Convert.ToString(cboToClinic.SelectedValue)
         Dim mCurrentDate As Date = Date.Today
         Dim mStartTextTime As String = umeStart.Text
         Dim mEndTextTime As String = umeEnd.Text
@@ -174,7 +174,8 @@ Public Class frmRescheduleBlockOfAppointments
 
                 mChangeTime = False
                 ' Times become HHMM integers. For example, "1:30 PM" loses its suffix, is padded
-                ' to "01:30", becomes 130 and then 1330. A value of exactly 1200 is not shifted.
+                ' to "01:30", becomes 130 and then 1330. A PM time in the 12 o'clock hour is not
+                ' shifted, and an AM time in that hour drops to 00xx.
                 If mStartTextTime.IndexOf("PM") > -1 Then
                     mChangeTime = True
                 End If
@@ -192,8 +193,10 @@ Public Class frmRescheduleBlockOfAppointments
 
                         mStartTime = Integer.Parse(mStartTextTime)
 
-                        If mChangeTime AndAlso mStartTime <> 1200 Then
+                        If mChangeTime AndAlso mStartTime < 1200 Then
                             mStartTime = mStartTime + 1200
+                        ElseIf Not mChangeTime AndAlso mStartTime >= 1200 AndAlso mStartTime < 1300 AndAlso umeStart.Text.IndexOf("AM") > -1 Then
+                            mStartTime = mStartTime - 1200
                         End If
                         ' Cleared after a successful start parse, so the end time is shifted only
                         ' by its own suffix.
@@ -219,8 +222,10 @@ Public Class frmRescheduleBlockOfAppointments
 
                         mEndTime = Integer.Parse(mEndTextTime)
 
-                        If mChangeTime AndAlso mEndTime <> 1200 Then
+                        If mChangeTime AndAlso mEndTime < 1200 Then
                             mEndTime = mEndTime + 1200
+                        ElseIf Not mChangeTime AndAlso mEndTime >= 1200 AndAlso mEndTime < 1300 AndAlso umeEnd.Text.IndexOf("AM") > -1 Then
+                            mEndTime = mEndTime - 1200
                         End If
                     Catch ex As Exception
                         mRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResManager.GetString(10225D), "", CStr(umeEnd.Tag))
@@ -229,7 +234,7 @@ Public Class frmRescheduleBlockOfAppointments
 
                 ' Stays True only while no field-level error has been added. It gates the server
                 ' lookups below.
-                Dim mChangeControlBackColor As Boolean = True
+                Dim mChangeControlBackColor As Boolean = (mRules.Count = 0)
                 If cboFromClinic.Text.Trim = String.Empty Then
                     mRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResManager.GetString(10032D).Replace("{Control Label}", "Reschedule From Clinic"), "", CType(cboFromClinic.Tag, String))
                     mChangeControlBackColor = False
@@ -377,8 +382,12 @@ Public Class frmRescheduleBlockOfAppointments
                                     ' span from mFromDate to mToDate.
                                     mResourceSchedules = WIC.ServiceAgents.Instance.CalendarServicesAgent().GetResourceSchedules(Me.mAgencyId, mToClinic, mFromDate, mToDate)
 
-                                    ' Every schedule item on the from date is checked here, not
-                                    ' only those inside the time window.
+                                    ' Only schedule items on the from date that lie within the
+                                    ' time window, the ones that are moved, are checked here.
+                                    Dim mWindowFilters As New DRALENIA.BPDS.DataAccess.Filters
+                                    mWindowFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("StartTime", DRALENIA.BPDS.DataAccess.OperatorType.GreaterThanOrEqualTo, mStartTime), DRALENIA.BPDS.DataAccess.ComparerType.And)
+                                    mWindowFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("EndTime", DRALENIA.BPDS.DataAccess.OperatorType.LessThanOrEqualTo, mEndTime), DRALENIA.BPDS.DataAccess.ComparerType.And)
+                                    mScheduleListItemsFrom = mScheduleListItemsFrom.Search(mWindowFilters)
                                     For Each mScheduleListItem In mScheduleListItemsFrom
                                         mResourceId = mScheduleListItem.AppointmentResourceId.ToString
 
@@ -580,18 +589,19 @@ Public Class frmRescheduleBlockOfAppointments
                     ' The final True is passed only on the "generate now" path. Both other paths
                     ' pass False.
                     mAppointmentListItems = WIC.ServiceAgents.Instance.CalendarServicesAgent().RescheduleBlockOfAppointments(mAgencyId, cboFromClinic.SelectedValue.ToString(), cboToClinic.SelectedValue.ToString(), CDate(uccFromDate.Value), umeStart.Text, umeEnd.Text, CDate(uccToDate.Value), True)
-                    Dim mfrmGenerateAppointmentNotice = New frmGenerateAppointmentNotice
-                    mfrmGenerateAppointmentNotice.AppointmentListItems = mAppointmentListItems
-                    mfrmGenerateAppointmentNotice.AppointmentNoticeReportType = WIC.Windows.Calendar.AppointmentNoticeReportTypeEnum.anrNotice
-                    mfrmGenerateAppointmentNotice.Mode = WIC.Windows.Calendar.FormModeEnum.fmReschedule
-                    mfrmGenerateAppointmentNotice.ShowDialog()
-                    ' The notice report is generated only if the user confirms the notice dialog.
-                    If mfrmGenerateAppointmentNotice.DialogResult = DialogResult.OK Then
-                        ' Takes the text before " - ", the clinic id prefix added in LoadClinics.
-                        mfrmGenerateAppointmentNotice.AppointmentRescheduleToClinic = Mid(cboToClinic.Text, 1, InStr(cboToClinic.Text, " - ", CompareMethod.Text) - 1)
+                    Using mfrmGenerateAppointmentNotice = New frmGenerateAppointmentNotice
                         mfrmGenerateAppointmentNotice.AppointmentListItems = mAppointmentListItems
-                        mfrmGenerateAppointmentNotice.GenerateNoticeReport()
-                    End If
+                        mfrmGenerateAppointmentNotice.AppointmentNoticeReportType = WIC.Windows.Calendar.AppointmentNoticeReportTypeEnum.anrNotice
+                        mfrmGenerateAppointmentNotice.Mode = WIC.Windows.Calendar.FormModeEnum.fmReschedule
+                        mfrmGenerateAppointmentNotice.ShowDialog()
+                        ' The notice report is generated only if the user confirms the notice dialog.
+                        If mfrmGenerateAppointmentNotice.DialogResult = DialogResult.OK Then
+                            ' Takes the text before " - ", the clinic id prefix added in LoadClinics.
+                            mfrmGenerateAppointmentNotice.AppointmentRescheduleToClinic = Mid(cboToClinic.Text, 1, InStr(cboToClinic.Text, " - ", CompareMethod.Text) - 1)
+                            mfrmGenerateAppointmentNotice.AppointmentListItems = mAppointmentListItems
+                            mfrmGenerateAppointmentNotice.GenerateNoticeReport()
+                        End If
+                    End Using
                 Else
                     mAppointmentListItems = WIC.ServiceAgents.Instance.CalendarServicesAgent().RescheduleBlockOfAppointments(mAgencyId, cboFromClinic.SelectedValue.ToString(), cboToClinic.SelectedValue.ToString(), CDate(uccFromDate.Value), umeStart.Text, umeEnd.Text, CDate(uccToDate.Value), False)
                 End If
