@@ -481,6 +481,9 @@ Namespace WIC.Windows.Calendar
                             SortDataGrid(True, TimeColumnName)
                         End If
                         dgAppointments.Refresh()
+                        If mSelectedRow >= mScheduleListItems.Count Then
+                            mSelectedRow = mScheduleListItems.Count - 1
+                        End If
                         ' mSelectedRow must be a valid index into the list. Handlers reset it to 0
                         ' before calling here, and IsGridItemSelected may move it to the last
                         ' selected row.
@@ -735,12 +738,11 @@ Namespace WIC.Windows.Calendar
             Dim dtr As DataRow
 
             Try
-                ' FirstOfCurrentMonth actually holds the last day of the current month. Month,
-                ' days in month and year are joined as month/day/year, so a 30-day month gives its
+                ' FirstOfCurrentMonth actually holds the last day of the current month. It is
+                ' built from the year, month and days in month, so a 30-day month gives its
                 ' 30th.
-                FirstOfCurrentMonth = CDate(Today.Month & "/" & _
-                                            DateTime.DaysInMonth(Today.Year, Today.Month) & _
-                                            "/" & Today.Year)
+                FirstOfCurrentMonth = New Date(Today.Year, Today.Month, _
+                                               DateTime.DaysInMonth(Today.Year, Today.Month))
 
                 ' The fetch window runs from 60 days before today to one year after the end of
                 ' this month. This is the same range the calendar is held to on load, so every day
@@ -777,7 +779,7 @@ Namespace WIC.Windows.Calendar
                 ' spans 60 days, so it also covers the days the view fills in from the next and
                 ' previous months. Example: if the first shown month has 31 days, the window runs
                 ' from 15 days before its 1st to the 15th of the following month.
-                LowColorCodeDate = CDate(CurMonth.ToString & "/01/" & CurYear.ToString)
+                LowColorCodeDate = New Date(CurYear, CurMonth, 1)
                 LowColorCodeDate = LowColorCodeDate.AddDays(-15)
 
                 HighColorCodeDate = LowColorCodeDate.AddDays(60)
@@ -947,6 +949,8 @@ Namespace WIC.Windows.Calendar
                 ' Errors are shown here and not rethrown, so callers looping over several items
                 ' carry on.
                 HandleException(ex, Me.Text)
+            Finally
+                ConfirmInfo.Dispose()
             End Try
 
         End Sub
@@ -1076,9 +1080,8 @@ Namespace WIC.Windows.Calendar
                 cboResource.Text = "Clinic Staff"
                 ' As in ColorCodeCalendar, this is the last day of the current month, not the
                 ' first.
-                FirstOfCurrentMonth = CDate(Today.Month & "/" & _
-                                            DateTime.DaysInMonth(Today.Year, Today.Month) & _
-                                            "/" & Today.Year)
+                FirstOfCurrentMonth = New Date(Today.Year, Today.Month, _
+                                               DateTime.DaysInMonth(Today.Year, Today.Month))
 
                 ' Set schedule date range
                 uciUltraCalendarInfo.MinDate = DateAdd(DateInterval.Day, -60, Today.Date)
@@ -1181,6 +1184,7 @@ Namespace WIC.Windows.Calendar
                         If frmAppointmentsToSchedule.GivenMemberHadAppoinmentScheduled = True Then
                             DisplaySchedules(umvScheduleMaster.CalendarInfo.ActiveDay.Date)
                         End If
+                        frmAppointmentsToSchedule.Dispose()
                     Else
                         Dim frmAppointmentsToSchedule As New frmAppointmentsToSchedule
                         Dim ClassScheduleListItems As New ClassScheduleListItems
@@ -1216,6 +1220,7 @@ Namespace WIC.Windows.Calendar
                         If frmAppointmentsToSchedule.GivenMemberHadAppoinmentScheduled = True Then
                             DisplaySchedules(umvScheduleMaster.CalendarInfo.ActiveDay.Date)
                         End If
+                        frmAppointmentsToSchedule.Dispose()
 
                     End If
 
@@ -1247,10 +1252,13 @@ Namespace WIC.Windows.Calendar
                     ' IsGridResize in that case, so no sort happens.
                     If Not IsGridResize Then
 
-                        GuiUtils.SortDataGrid(dgAppointments, dgAppointments.TableStyles(dgAppointments.TableStyles(0).MappingName).GridColumnStyles(hti.Column).MappingName, mSortColumn, mSortDirection)
+                        mLastSortedColumn = dgAppointments.TableStyles(dgAppointments.TableStyles(0).MappingName).GridColumnStyles(hti.Column).MappingName
+                        If mLastSortedColumn.Equals(FormattedTimeColumnName) Then
+                            mLastSortedColumn = TimeColumnName
+                        End If
+                        GuiUtils.SortDataGrid(dgAppointments, mLastSortedColumn, mSortColumn, mSortDirection)
                         ' The column and direction are kept so DisplaySchedules can reapply this
                         ' sort after a reload.
-                        mLastSortedColumn = dgAppointments.TableStyles(dgAppointments.TableStyles(0).MappingName).GridColumnStyles(hti.Column).MappingName
                         If mLastSortedColumn = mSortColumn Then
                             mLastSortDirection = mSortDirection
                         Else
@@ -1401,6 +1409,7 @@ Namespace WIC.Windows.Calendar
                     frmGenerateAppointmentNotice.GenerateNoticeReport()
                 End If
 
+                frmGenerateAppointmentNotice.Dispose()
                 frmGenerateAppointmentNotice = Nothing
                 AppointmentIds = Nothing
 
@@ -1445,6 +1454,7 @@ Namespace WIC.Windows.Calendar
                                 ApptListItem = ServiceAgents.Instance.CalendarServicesAgent.GetAppointment(item.Id)
                                 ApptListItem.IsConfirmed = True
                                 ServiceAgents.Instance.CalendarServicesAgent.SaveAppointment(ApptListItem)
+                                item.IsConfirmed = True
 
                             Else
 
@@ -1469,6 +1479,7 @@ Namespace WIC.Windows.Calendar
                             ApptListItem = ServiceAgents.Instance.CalendarServicesAgent.GetAppointment(mScheduleListItem.Id)
                             ApptListItem.IsConfirmed = True
                             ServiceAgents.Instance.CalendarServicesAgent.SaveAppointment(ApptListItem)
+                            mScheduleListItem.IsConfirmed = True
                         Else
 
                             ' Grid item was a group education class.
@@ -1491,9 +1502,8 @@ Namespace WIC.Windows.Calendar
                     For Each newSchedule In mScheduleListItems
                         If item.Id = newSchedule.Id Then
                             newSchedule.IsConfirmed = item.IsConfirmed
-                            ' Formatting to MM/dd/yyyy and parsing back drops the time of day from
-                            ' the confirmed date.
-                            newSchedule.ConfirmedDate = CDate(item.ConfirmedDate.ToString("MM/dd/yyyy"))
+                            ' Taking the date part drops the time of day from the confirmed date.
+                            newSchedule.ConfirmedDate = item.ConfirmedDate.Date
                             newSchedule.ConfirmedComment = item.ConfirmedComment
                         End If
 
