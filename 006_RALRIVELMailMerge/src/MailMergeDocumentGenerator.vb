@@ -525,12 +525,13 @@ Public Class MailMergeDocumentGenerator
                 RaiseEvent PrintDocumentCreated(CType(RunData, MailMergeItem).Recipient)
                 RaiseEvent DocumentSubmitted(CType(RunData, MailMergeItem))
             End If
+        Catch ex As Exception
+            OnChildExceptionOccured(sender, ex)
+        Finally
             'Clean up new doc.
             If TypeOf sender Is WordprocessingDocumentConverter Then
                 DirectCast(sender, WordprocessingDocumentConverter).CleanUp()
             End If
-        Catch ex As Exception
-            OnChildExceptionOccured(sender, ex)
         End Try
     End Sub
 
