@@ -208,9 +208,9 @@ Public Class MailMergeItem
 
     Try
 
-      ' ASCII is used for the display names, subject and body, so non-ASCII text does not pass
+      ' UTF-8 is used for the display names, subject and body, so non-ASCII text passes
       ' through intact.
-      Sender = New MailAddress(Me.Sender.RalrivelContactEmail, Me.Sender.DisplayName, Encoding.ASCII)
+      Sender = New MailAddress(Me.Sender.RalrivelContactEmail, Me.Sender.DisplayName, Encoding.UTF8)
     Catch ex As FormatException
 
       ' Only FormatException is caught here. For a null or empty address, MailAddress throws
@@ -221,7 +221,7 @@ Public Class MailMergeItem
 
     Try
 
-      Recipients = New MailAddress(Me.Recipient.RalrivelContactEmail, Me.Recipient.DisplayName, Encoding.ASCII)
+      Recipients = New MailAddress(Me.Recipient.RalrivelContactEmail, Me.Recipient.DisplayName, Encoding.UTF8)
     Catch ex As FormatException
 
       Throw New FormatException("The format of the recipient E-mail address " + Me.Recipient.RalrivelContactEmail + " is not valid.")
@@ -233,13 +233,14 @@ Public Class MailMergeItem
 
     'Add the subject to the mail message
     Result.Subject = Me.Content.Subject
-    Result.SubjectEncoding = Encoding.ASCII
+    Result.SubjectEncoding = Encoding.UTF8
 
     'Add the body to the mail message
     Result.Body = Me.Content.Body
-    Result.BodyEncoding = Encoding.ASCII
+    Result.BodyEncoding = Encoding.UTF8
 
     'Add the attachments to the mail message
+    Try
     For Each MailMergeFileAttachement As MailMergeFile In Files
 
       'Create the file attachment
@@ -263,6 +264,10 @@ Public Class MailMergeItem
       Result.Attachments.Add(MailMessageAttachment)
 
     Next
+    Catch
+      Result.Dispose()
+      Throw
+    End Try
 
     Return Result
 
