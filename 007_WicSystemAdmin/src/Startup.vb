@@ -17,8 +17,8 @@ Public Class Startup
     ''' the exit.
     ''' </summary>
     Private Shared mLogEntryId As Integer
-    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
     <STAThread()> _
     Shared Sub Main(ByVal args() As String)
@@ -47,8 +47,8 @@ Public Class Startup
                 Next
                 Dim ret As Long
                 ' OpenIcon restores a minimised window before it is brought to the front.
-                ret = OpenIcon(h)
-                ret = SetForegroundWindow(h)
+                ret = OpenIcon(New IntPtr(h))
+                ret = SetForegroundWindow(New IntPtr(h))
             Else
                 ' check to see if application is in offline mode
 
