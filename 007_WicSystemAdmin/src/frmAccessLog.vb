@@ -269,10 +269,6 @@ Public Class frmAccessLog
 
             Verify()
 
-            ' Each filter starts from an empty collection, so results never accumulate across
-            ' runs.
-            mAccessLogItems = New AccessLogItems()
-
             AddColumnsToGrid()
 
             ' The service call reads the calendar combos directly, not mFromDate. An empty combo
@@ -300,6 +296,10 @@ Public Class frmAccessLog
                 MsgBox("The ""All"" option is returning " & numOfRows & " records exceeding the computer's available memory.  Please purge the system access log and retry or provide additional filter criteria.", MsgBoxStyle.Exclamation, Me.Text)
                 Exit Sub
             End If
+
+            ' Each filter starts from an empty collection, so results never accumulate across
+            ' runs.
+            mAccessLogItems = New AccessLogItems()
 
             xlator.fromXML(xmlString, mAccessLogItems)
 
