@@ -178,9 +178,12 @@ Public Class frmEBTManagementUtil
         dsData = DataSetFromDataGridView(dataGridSource, DataGridViewElementStates.Visible, DataGridViewElementStates.None)
         sheetName(0) = firstSheetName
         Me.Cursor = Cursors.WaitCursor
-        CreateExcelWorkbook(filename, sheetName, dsData, True)
-        dsData.Dispose()
-        Me.Cursor = Cursors.Default
+        Try
+            CreateExcelWorkbook(filename, sheetName, dsData, True)
+        Finally
+            dsData.Dispose()
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -339,6 +342,8 @@ Public Class frmEBTManagementUtil
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
     End Sub
@@ -398,6 +403,8 @@ Public Class frmEBTManagementUtil
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
     End Sub
@@ -462,6 +469,8 @@ Public Class frmEBTManagementUtil
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -552,6 +561,8 @@ Public Class frmEBTManagementUtil
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -577,6 +588,8 @@ Public Class frmEBTManagementUtil
             MsgBox("Settings saved successfully.", MsgBoxStyle.Information, Me.Text)
         Catch ex As Exception
             HandleException(ex, Me.Text)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -602,6 +615,8 @@ Public Class frmEBTManagementUtil
             MsgBox("QUALATIA Return File Service log data from " & dtPurgeLogStartDt.Value.ToShortDateString & " to " & dtPurgeLogEndDt.Value.ToShortDateString & " successfully purged. ", MsgBoxStyle.Information, Me.Text)
         Catch ex As Exception
             HandleException(ex, Me.Text)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -635,6 +650,8 @@ Public Class frmEBTManagementUtil
             MsgBox(fileName & " file " & xmlString & " recovered successfully.", MsgBoxStyle.Information, Me.Text)
         Catch ex As Exception
             HandleException(ex, Me.Text)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
