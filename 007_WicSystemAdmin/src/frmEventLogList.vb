@@ -63,11 +63,12 @@ Public Class frmEventLogList
             ' staying in collection order.
             RowIndex = dgEventLogs.CurrentCell.RowNumber
             dgEventLogs.Select(RowIndex)
-            Dim objViewLog As New WIC.Windows.Common.frmViewLog
-            objViewLog.TextToDisplay() = mEventLogItems.Item(RowIndex).LogText
-            objViewLog.CallingModule = WIC.Common.CallingModuleTypeEnum.Admin
-            objViewLog.ViewOnly = True
-            objViewLog.ShowDialog()
+            Using objViewLog As New WIC.Windows.Common.frmViewLog
+                objViewLog.TextToDisplay() = mEventLogItems.Item(RowIndex).LogText
+                objViewLog.CallingModule = WIC.Common.CallingModuleTypeEnum.Admin
+                objViewLog.ViewOnly = True
+                objViewLog.ShowDialog()
+            End Using
         End If
 
     End Sub
@@ -87,6 +88,7 @@ Public Class frmEventLogList
         Catch ex As System.Exception
             HandleException(ex, Me.Text)
         Finally
+            objViewLog.Dispose()
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
 
