@@ -119,6 +119,7 @@ Public Class frmFilterApptsByResource
             End If
             Me.Cursor = System.Windows.Forms.Cursors.Default
         Catch ex As System.Exception
+            Me.Cursor = System.Windows.Forms.Cursors.Default
             HandleException(ex, Me.Text)
         End Try
     End Sub
@@ -133,6 +134,7 @@ Public Class frmFilterApptsByResource
         Dim pt As Point
         Dim objTranslator As DRALENIA.BPDS.DataAccess.Translator
 
+        If dgFilters.DataSource Is Nothing Then Exit Sub
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Try
 
@@ -174,6 +176,7 @@ Public Class frmFilterApptsByResource
             mAfterCurrentCellChanged = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
         Catch ex As System.Exception
+            Me.Cursor = System.Windows.Forms.Cursors.Default
             HandleException(ex, Me.Text)
         End Try
     End Sub
