@@ -123,8 +123,8 @@ Public Class frmMedicalClinic
             End With
 
         Catch ex As Exception
-            ' Errors are reported here and not rethrown, so btnOK_Click continues on to Verify.
-            Me.HandleException(ex, Me.Text)
+            ' Errors are rethrown, so btnOK_Click reports them and stops before Verify.
+            Throw
         End Try
     End Sub
 
