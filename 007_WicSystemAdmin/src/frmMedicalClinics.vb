@@ -23,8 +23,8 @@ Public Class frmMedicalClinics
     Private mMedicalClinic As New WIC.Participant.MedicalClinic
     Private mResourceManager As New ResourceManager
     ''' <summary>
-    ''' Row that Edit and Delete act on. It is set only by mouse clicks in the grid and reset to 0
-    ''' after a delete, so it starts at 0, the first row, which Load selects.
+    ''' Row that Edit and Delete act on. It is taken from the grid's current row on mouse clicks, Edit
+    ''' and Delete, and reset to 0 after a delete, so it starts at 0, the first row, which Load selects.
     ''' </summary>
     Private RowIndex As Integer
 #End Region
@@ -146,6 +146,7 @@ Public Class frmMedicalClinics
             Try
                 translator = New Translator
 
+                RowIndex = dgMedicalClinics.CurrentCell.RowNumber
                 MedClinicString = ServiceInstance.ParticipantServices.GetMedicalClinic(mMedicalClinics.Item(RowIndex).MedicalClinicId)
 
                 translator.fromXML(MedClinicString, mMedicalClinic)
@@ -172,6 +173,7 @@ Public Class frmMedicalClinics
             Catch ex
                 Me.HandleException(ex, Me.Text)
             Finally
+                frmMedClinic.Dispose()
                 Me.Cursor = System.Windows.Forms.Cursors.Default
             End Try
         Else
@@ -224,6 +226,7 @@ Public Class frmMedicalClinics
             Catch ex
                 Me.HandleException(ex, Me.Text)
             Finally
+                frmMedClinic.Dispose()
                 tran = Nothing
                 Me.Cursor = System.Windows.Forms.Cursors.Default
             End Try
@@ -255,6 +258,7 @@ Public Class frmMedicalClinics
                 Dim IsClinicInUse As String
 
                 Dim blnIndicator As Boolean = False
+                RowIndex = dgMedicalClinics.CurrentCell.RowNumber
                 clinicId = mMedicalClinics.Item(RowIndex).MedicalClinicId
 
                 IsClinicInUse = CStr(ServiceInstance.ParticipantServices.IsMedicalClinicInUse(clinicId))
@@ -338,6 +342,7 @@ Public Class frmMedicalClinics
                     dgMedicalClinics.DataSource = mMedicalClinics
                     dgMedicalClinics.Refresh()
                 End If
+                frmMedicalClinic.Dispose()
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
