@@ -40,8 +40,9 @@ Public Class frmMedicalProviders
     Private mResourceManager As New ResourceManager
 
     ''' <summary>
-    ''' Row that Edit and Delete act on. It is set by MouseUp and DoubleClick and reset to 0 after a
-    ''' delete. It starts at 0, which matches the first row selected on load.
+    ''' Row that Edit and Delete act on. It is set from the grid's current row by MouseUp, DoubleClick,
+    ''' Edit and Delete, and reset to 0 after a delete. It starts at 0, which matches the first row
+    ''' selected on load.
     ''' </summary>
     Private RowIndex As Integer
 
@@ -147,6 +148,7 @@ Public Class frmMedicalProviders
 
             Try
 
+                RowIndex = dgMedicalProviders.CurrentCell.RowNumber
                 medicalProviderTranslator = New Translator
                 ' A fresh copy is fetched from the service by ID. The shared mMedicalProvider
                 ' object is filled and passed to the dialog.
@@ -159,8 +161,7 @@ Public Class frmMedicalProviders
 
                 If medicalProvider.ShowDialog() = DialogResult.OK Then
 
-                    ' The edited provider replaces the item at the grid's current row, not at
-                    ' RowIndex.
+                    ' The edited provider replaces the item at the grid's current row.
                     mMedicalProviders.Item(dgMedicalProviders.CurrentCell.RowNumber) = medicalProvider.MedicalProvider
 
                     dgMedicalProviders.DataSource = mMedicalProviders
@@ -184,6 +185,7 @@ Public Class frmMedicalProviders
             Finally
 
                 MyBase.Cursor = Cursors.Default
+                medicalProvider.Dispose()
 
             End Try
 
@@ -212,7 +214,6 @@ Public Class frmMedicalProviders
                     ' The list is not sorted again here, so the new provider shows last until the
                     ' list is reloaded.
                     mMedicalProviders.Add(medicalProviders.MedicalProvider)
-                    medicalProviders.Dispose()
 
                     ' Clearing the data source and giving the grid a new BindingContext before
                     ' rebinding makes it pick up the changed row count.
@@ -237,6 +238,7 @@ Public Class frmMedicalProviders
                 HandleException(ex, Me.Text)
             Finally
                 medicalProviderTranslator = Nothing
+                medicalProviders.Dispose()
                 MyBase.Cursor = Cursors.Default
             End Try
 
@@ -269,6 +271,7 @@ Public Class frmMedicalProviders
                 Dim medicalProvidersTranslator As New Translator
                 IsUsedFlag = False
 
+                RowIndex = dgMedicalProviders.CurrentCell.RowNumber
                 MedicalProviderID = mMedicalProviders.Item(RowIndex).MedicalProviderId
                 ' The service result is compared as text, so any value other than exactly "False"
                 ' counts as in use and blocks the deletion.
@@ -339,13 +342,14 @@ Public Class frmMedicalProviders
 
         Dim results As String
         Dim medicalProviderTranslator As Translator
-        Dim medicalProvider As frmMedicalProvider
+        Dim medicalProvider As frmMedicalProvider = Nothing
 
         MyBase.Cursor = Cursors.Default
 
         Try
 
-            If dgMedicalProviders.DataSource IsNot Nothing Then
+            If dgMedicalProviders.DataSource IsNot Nothing AndAlso _
+            ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.READWRITE, FeatureTypeEnum.MAINTAIN_MEDICAL_PROVIDER) Then
 
                 medicalProvider = New frmMedicalProvider()
 
@@ -373,6 +377,7 @@ Public Class frmMedicalProviders
         Finally
 
             MyBase.Cursor = Cursors.Default
+            If medicalProvider IsNot Nothing Then medicalProvider.Dispose()
 
         End Try
 
