@@ -173,6 +173,9 @@ Public Class frmOrganizations
             dgOrganizations.ScrollToRow(intIndex)
         End If
 
+        Me.btnEdit.Enabled = mOrganizations IsNot Nothing AndAlso mOrganizations.Count > 0
+        Me.btnDelete.Enabled = Me.btnEdit.Enabled
+
         mHasChanges = True
     End Sub
 
