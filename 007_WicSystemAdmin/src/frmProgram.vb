@@ -596,8 +596,11 @@ Public Class frmProgram
                         bIsUsedPgm = CType(isUsedPrograms, Boolean)
 
                         If bIsUsedPgm Then
-                            MsgBox("Visibility for this program cannot be changed because participants have already been referred to organizations within the program.", MsgBoxStyle.OkOnly, Me.Text)
-                            Exit Sub
+                            mBrokenRules.Clear()
+                            mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, _
+                                             "Visibility for this program cannot be changed because participants have already been referred to organizations within the program.", _
+                                             "", CStr(radState.Tag))
+                            Throw New DRALENIA.BPDS.FormVerificationException(mBrokenRules)
                         Else
                             translator.toXML(mReferralItem, strXMLReferralItemIn)
                             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -654,7 +657,7 @@ Public Class frmProgram
             strXMLProgramOut = WIC.ServiceAgents.ServiceInstance.ParticipantServices().SaveProgram(strXMLReferralItemIn, strXMLProgramLocationsIn, strXMLAgencyProgramLocationsIn, strXMLProgramOrganizationsIn)
 
         Catch ex As System.Exception
-            HandleException(ex, Me.Text)
+            Throw
         End Try
     End Sub
 
@@ -1116,7 +1119,7 @@ Public Class frmProgram
                 Dim organization As WIC.Participant.Organization
                 organization = mOrganizations.Item(lstOrganizations.SelectedIndex)
                 If organization.IsNew Then
-                    mOrganizations.Delete(mOrganizations.IndexOf(lstOrganizations.SelectedIndex))
+                    mOrganizations.Delete(mOrganizations.IndexOf(organization))
                 Else
                     mOrganizations.RemoveAt(lstOrganizations.SelectedIndex)
                 End If
