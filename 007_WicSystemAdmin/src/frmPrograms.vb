@@ -99,7 +99,7 @@ Public Class frmPrograms
         xml = WIC.ServiceAgents.ServiceInstance.ParticipantServices.GetReferralPrograms(ApplicationManager.CurrentStaffMember.Location.AgencyId, cboClinic.SelectedValue)
         xmlTranslator.fromXML(xml, mReferralItems)
 
-        ' When no programs come back, the tree keeps the ReferralItems it already had when
+        ' When no programs come back, the tree is emptied and given the empty collection before
         ' Initialize runs.
         If mReferralItems.Count > 0 Then
 
@@ -163,6 +163,9 @@ Public Class frmPrograms
             ' Edit or Delete run.
             mReferralItems = tmpReferralItems
 
+        Else
+            CtlReferralProgramsView.tvReferrals.Nodes.Clear()
+            CtlReferralProgramsView.ReferralItems = mReferralItems
         End If
 
         CtlReferralProgramsView.Initialize()
@@ -216,20 +219,21 @@ Public Class frmPrograms
             If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Create, FeatureTypeEnum.Programs) Then
 
                 Me.Cursor = Cursors.Default
-                Dim referralProgramForm As New frmProgram
+                Using referralProgramForm As New frmProgram
 
-                ' The ?. operator leaves the dialog without an icon when this form has none.
-                referralProgramForm.Icon = Me.Icon?.Clone()
-                ' The dialog gets the tree's collection, which still holds the repeats removed
-                ' from mReferralItems.
-                referralProgramForm.ReferralItems = CtlReferralProgramsView.ReferralItems
-                referralProgramForm.FormMode = FormModeTypeEnum.Add
+                    ' The ?. operator leaves the dialog without an icon when this form has none.
+                    referralProgramForm.Icon = Me.Icon?.Clone()
+                    ' The dialog gets the tree's collection, which still holds the repeats removed
+                    ' from mReferralItems.
+                    referralProgramForm.ReferralItems = CtlReferralProgramsView.ReferralItems
+                    referralProgramForm.FormMode = FormModeTypeEnum.Add
 
-                If referralProgramForm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    ' Reloading reruns the permission checks and BindClinics, which selects the
-                    ' first clinic again.
-                    frmPrograms_Load(sender, e)
-                End If
+                    If referralProgramForm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                        ' Reloading reruns the permission checks and BindClinics, which selects the
+                        ' first clinic again.
+                        frmPrograms_Load(sender, e)
+                    End If
+                End Using
             Else
                 MsgBox(ResourceManager.GetString(5109D, _
                        "add", _
@@ -250,17 +254,18 @@ Public Class frmPrograms
 
             If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Update, FeatureTypeEnum.Programs) Then
                 Me.Cursor = Cursors.WaitCursor
-                Dim referralProgramForm As New frmProgram
+                Using referralProgramForm As New frmProgram
 
-                referralProgramForm.Icon = Me.Icon?.Clone()
-                referralProgramForm.ReferralItems = CtlReferralProgramsView.ReferralItems
-                referralProgramForm.ReferralItem = mReferralItem
-                referralProgramForm.OriginalReferralItem = mReferralItem
-                referralProgramForm.FormMode = FormModeTypeEnum.Modify
+                    referralProgramForm.Icon = Me.Icon?.Clone()
+                    referralProgramForm.ReferralItems = CtlReferralProgramsView.ReferralItems
+                    referralProgramForm.ReferralItem = mReferralItem
+                    referralProgramForm.OriginalReferralItem = mReferralItem
+                    referralProgramForm.FormMode = FormModeTypeEnum.Modify
 
-                If referralProgramForm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    frmPrograms_Load(sender, e)
-                End If
+                    If referralProgramForm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                        frmPrograms_Load(sender, e)
+                    End If
+                End Using
 
             Else
                 MsgBox(ResourceManager.GetString(5109D, _
@@ -298,13 +303,15 @@ Public Class frmPrograms
             Me.mReferralItem = referralItem
 
 
+            ' With organizations shown, a program node comes as Nothing and is looked up below; an
+            ' organization node leaves Edit and Delete off.
             If (mReferralItem Is Nothing) Then
                 btnAdd.Enabled = True
                 btnEdit.Enabled = True
                 btnDelete.Enabled = True
 
             Else
-                btnAdd.Enabled = False
+                btnAdd.Enabled = True
                 btnEdit.Enabled = False
                 btnDelete.Enabled = False
 
@@ -330,7 +337,7 @@ Public Class frmPrograms
                 'this was a program level clicked in the treeview but it was not added
                 'to the referraltype collection....do not allow access
                 mReferralItem = Nothing
-                btnAdd.Enabled = False
+                btnAdd.Enabled = True
                 btnEdit.Enabled = False
                 btnDelete.Enabled = False
             End If
