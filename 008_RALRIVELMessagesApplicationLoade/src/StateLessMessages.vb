@@ -69,7 +69,7 @@ Imports RALRIVEL.Patterns
 
 End Class
 
-Public Class ApplicationLoaderMessageEventArgs
+<Serializable()> Public Class ApplicationLoaderMessageEventArgs
 
     Implements IMessageEventArgs
 
