@@ -107,13 +107,13 @@ Public Class BenefitDateRollingMonth
                     ' The expectedFDTU is before today.  We can't have any coverage gaps,
                     ' so we must set the FDTU to the earliest non-overlapping date
                     expectedFDTU = lastSet_LDTU.AddDays(1)
-                    If expectedFDTU.Month - MostRecent.PrintedFDTU.Month > 1 Then
+                    If DateDiff(DateInterval.Month, MostRecent.PrintedFDTU, expectedFDTU) > 1 Then
                         expectedFDTU = expectedFDTU.FirstDayOfMonth.AddDays(-1)
                     End If
                 ElseIf lastSet_LDTU.AddDays(30) > Me.Today Then
                     ' We can allow a one month gap without issuing for today.
                     expectedFDTU = lastSet_LDTU.AddDays(1)
-                    If expectedFDTU.Month - MostRecent_FDTU.Month > 1 Then
+                    If DateDiff(DateInterval.Month, MostRecent_FDTU, expectedFDTU) > 1 Then
                         expectedFDTU = expectedFDTU.FirstDayOfMonth.AddDays(-1)
                     End If
                 End If
