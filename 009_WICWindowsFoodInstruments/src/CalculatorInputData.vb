@@ -206,11 +206,11 @@ Public Class CalculatorInputData
                 If WIC.Participant.ParticipantUtils.GetAgeCategory(Enums.WicStatusCode.Child, Dob).AgeCategoryId = AgeCatID Then
                     Return Dob
                 End If
-                Dob = Today.AddMonths(-2).AddDays(-1)
+                Dob = Today.AddYears(-2).AddDays(-1)
                 If WIC.Participant.ParticipantUtils.GetAgeCategory(Enums.WicStatusCode.Child, Dob).AgeCategoryId = AgeCatID Then
                     Return Dob
                 End If
-                Dob = Today.AddMonths(-3).AddDays(-1)
+                Dob = Today.AddYears(-3).AddDays(-1)
                 If WIC.Participant.ParticipantUtils.GetAgeCategory(Enums.WicStatusCode.Child, Dob).AgeCategoryId = AgeCatID Then
                     Return Dob
                 End If
@@ -284,9 +284,9 @@ Public Class CalculatorInputData
     Public Function GetMyValidBaseFoodCategories(Optional ByVal mFormulaQty As Decimal = 0,
                                                  Optional ByVal mHasBabyFood As Boolean = False) _
     As WIC.FoodInstruments.BaseFoodCategories
-        ' Only a missing table triggers a full load here. A table passed to the constructor, or
-        ' left by a filtered load, is used as it stands.
-        If mLimits Is Nothing Then
+        ' A missing table, or one left by a filtered load, triggers a full load here. A table
+        ' passed to the constructor is used as it stands.
+        If mLimits Is Nothing OrElse partialload Then
             LoadFoodLimits()
         End If
 
