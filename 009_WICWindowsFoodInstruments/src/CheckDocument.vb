@@ -1392,6 +1392,10 @@ Public Class CheckDocument
 
 	Protected Overrides Sub OnEndPrint(ByVal e As PrintEventArgs)
 		'ends print event
+		If mPrintPreviewFont IsNot Nothing Then
+			mPrintPreviewFont.Dispose()
+			mPrintPreviewFont = Nothing
+		End If
 
 	End Sub
 
