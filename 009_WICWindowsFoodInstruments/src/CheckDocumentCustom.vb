@@ -908,7 +908,8 @@ Public Class CheckDocumentCustom
                 oLayout = oNodes.Item(0)
 
                 CheckHeight = Integer.Parse(oLayout.Attributes.GetNamedItem("CheckHeight").Value)
-                ChecksPerPage = Integer.Parse(oLayout.Attributes.GetNamedItem("ChecksPerPage").Value)
+                mChecksPerPage = Integer.Parse(oLayout.Attributes.GetNamedItem("ChecksPerPage").Value)
+                ChecksPerPage = mChecksPerPage
 
                 ' Statewide pricing reads split last and first names, agency, phone and MaxPrice.
                 ' Otherwise the single name, the OnUs text and NotToExceedValue are read. Elements
@@ -1812,6 +1813,7 @@ Public Class CheckDocumentCustom
             ' font of the last field that set one. CInt rounds a fractional size to the nearest
             ' whole number, with halves going to the even one.
             If fontName.Trim.Length > 0 And fontSize.Trim.Length > 0 Then
+                If mPrintPreviewFont IsNot Nothing Then mPrintPreviewFont.Dispose()
                 mPrintPreviewFont = New Font(fontName, CInt(fontSize))
             End If
         Else
@@ -1825,6 +1827,7 @@ Public Class CheckDocumentCustom
             fontName = oLayout.SelectSingleNode(propName).Attributes.GetNamedItem("FontFamily").Value
             fontSize = oLayout.SelectSingleNode(propName).Attributes.GetNamedItem("FontSize").Value
             If fontName.Trim.Length > 0 And fontSize.Trim.Length > 0 Then
+                If mPrintPreviewFont IsNot Nothing Then mPrintPreviewFont.Dispose()
                 mPrintPreviewFont = New Font(fontName, CInt(fontSize))
             End If
         End If
