@@ -315,6 +315,7 @@ Public Class CheckPrinter
                 x.StartPosition = FormStartPosition.CenterScreen
                 x.Text = "Print Preview"
                 x.ShowDialog()
+                x.Dispose()
 
             Else
 
