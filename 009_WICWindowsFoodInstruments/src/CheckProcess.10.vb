@@ -59,6 +59,7 @@ Partial Public Class CheckProcess
                         captureSignature.FoodInstrumentIssuanceList = issuances
                         captureSignature.StateWicId = item.StateWicId
                         captureSignature.ShowDialog()
+                        captureSignature.Dispose()
                     End If
                 End If
             Next
