@@ -364,6 +364,7 @@ Partial Public Class CheckProcess
             ' 15 to Aug 14. DateSerial rolls month 13 into January of the next year. FDTU and LDTU
             ' are ByVal, so the caller's dates are unchanged.
             LDTU = DateSerial(Year(FDTU), Month(FDTU) + 1, FDTU.Day).AddDays(-1)
+            If LDTU > DateSerial(Year(FDTU), Month(FDTU) + 2, 0) Then LDTU = DateSerial(Year(FDTU), Month(FDTU) + 2, 0)
         End If
         mSelectedFoodPrescription = GetCurrentPrescription(MemberIssuance, FDTU, LDTU)
 
