@@ -491,7 +491,7 @@ Partial Public Class CheckProcess
 
     Public Sub GenerateAddressLabels(ByVal id As String, ByVal memberOnly As Boolean)
 
-        Dim frm As New Common.frmGenerateAddressLabelForChecks
+        Using frm As New Common.frmGenerateAddressLabelForChecks
 
 
         ' Cancelling the dialog prints nothing.
@@ -533,6 +533,7 @@ Partial Public Class CheckProcess
             Windows.Reporting.ReportManager.SendReportToPrinter(New HouseholdAddressLabelsReportDefinition(findStateWicId, reportParameters, labelType), PrinterType.Label, 1, WIC.Reporting.PaperOrientation.Landscape, WIC.Reporting.DuplexSetting.Simplex)
 
         End If
+        End Using
 
     End Sub
 
