@@ -266,7 +266,7 @@ Partial Public Class CheckProcess
                                 'Find and set full or half Package Size
                                 Dim diffDate As Integer
 
-                                diffDate = DateDiff(DateInterval.Day, mFDTU, mLDTU)
+                                diffDate = DateDiff(DateInterval.Day, dtFDTU, ldtu)
 
                                 ' Fewer days between the dates gives a higher code. Infants
                                 ' get "2", then "1", then "0" as the span passes each
@@ -377,7 +377,7 @@ Partial Public Class CheckProcess
 
                             ' Each distribution item involved must have a subcategory,
                             ' otherwise an exception stops the whole aggregation.
-                            If fd.FoodSubcategoryCd = "" Then
+                            If fd.FoodCategoryCd = "" Then
                                 Throw New Exception("EBT Category not established for Distribution ID: " & fd.DistributionItemId.ToString)
                             End If
                             If fd.FoodSubcategoryCd = "" Then
@@ -387,7 +387,7 @@ Partial Public Class CheckProcess
                         Else
                             For Each fid As ItemPurchaseSize In fiItemsMilkSizes
                                 fd = LoadFoodDistributionItem(fid.DistributionItemId)
-                                If fd.FoodSubcategoryCd = "" Then
+                                If fd.FoodCategoryCd = "" Then
                                     Throw New Exception("EBT Category not established for Distribution ID: " & fd.DistributionItemId.ToString)
                                 End If
                                 If fd.FoodSubcategoryCd = "" Then
@@ -399,7 +399,7 @@ Partial Public Class CheckProcess
                     ElseIf fiItemsMilkSizes.Count = 1 Then
                         Dim milkGallonFD As FoodDistributionItem = Nothing
                         milkGallonFD = LoadFoodDistributionItem(fiItemsMilkSizes(0).DistributionItemId)
-                        If milkGallonFD.FoodSubcategoryCd = "" Then
+                        If milkGallonFD.FoodCategoryCd = "" Then
                             Throw New Exception("EBT Category not established for Distribution ID: " & milkGallonFD.DistributionItemId.ToString)
                         End If
                         If milkGallonFD.FoodSubcategoryCd = "" Then
