@@ -242,6 +242,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                 ' issuance is zero or this is a service-site redemption, every item of that
                 ' issuance is recorded.
                 For piItemCnt = 0 To dsCurrentScriptItems.ScriptItems.Rows.Count - 1
+                    If dsCurrentScriptItems.ScriptItems.Rows(piItemCnt).RowState = DataRowState.Deleted Then Continue For
                     '"IsServiceSiteRedemption" added here for ver 1.4.54, pending transaction
                     If dsCurrentScriptItems.ScriptItems.Rows(piItemCnt).Item("IssuanceNumber") = psOrderBy AndAlso (dsCurrentScriptItems.ScriptItems.Rows(piItemCnt).Item("Quantity") > 0 Or psOrderBy = 0 Or IsServiceSiteRedemption = True) Then
 
@@ -288,6 +289,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                 '-- Purpose: Remove the void script item rows from the script data view after
                 '-- sending the ebt benefit issuance transaction to QUALATIA.  All new food instruments
                 '-- for future transactions remain.
+                pdvBenefitsView.RowFilter = "IssuanceNumber = '" & psOrderBy & "'"
                 For Each pdrView As DataRowView In pdvBenefitsView
                     ' The view is the caller's DefaultView, so these deletions mark the rows
                     ' deleted in the caller's dataset.
@@ -486,6 +488,7 @@ Public Function SendEBTVoid(ByVal clinicID As String, ByVal householdID As Strin
                     'Added to never send Issuance Number information
                     'When the Void fails
                     For piItemCnt = 0 To dsCurrentScriptItems.ScriptItems.Rows.Count - 1
+                        If dsCurrentScriptItems.ScriptItems.Rows(piItemCnt).RowState = DataRowState.Deleted Then Continue For
                         pdblPackedDecimal = ConvertPackedDecimalToDouble(dsCurrentScriptItems.ScriptItems.Rows(piItemCnt).Item("Quantity"), "999v99")
 
                         If dsCurrentScriptItems.ScriptItems.Rows(piItemCnt).Item("Category") = "19" Then
