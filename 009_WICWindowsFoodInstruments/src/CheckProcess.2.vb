@@ -299,8 +299,8 @@ Partial Public Class CheckProcess
                     End If
 
                     _member.AgeInMonths = CInt(GetAgeWithTypes(curMemberIssuance.DateOfbirth, Date.Today)(2))
-                    _member.HasValidCertification = True
-                    _member.CanAvailBenefits = True
+                    _member.HasValidCertification = Not (hasCertTermed OrElse hasNoCert)
+                    _member.CanAvailBenefits = curIssuanceFlg
                     newMemberIssuanceList.Add(_member)
                 End If
 
