@@ -580,7 +580,7 @@ Partial Public Class CheckProcess
                 ' Sorting by FDTU ascending makes index 0 the earliest set, which receives the
                 ' saved package size and reason.
                 remember.BenefitsIssuanceSet.Sort("FDTU", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
-                If hash.ContainsKey(remember.StateWicId) Then
+                If hash.ContainsKey(remember.StateWicId) AndAlso remember.BenefitsIssuanceSet.Count > 0 Then
                     chunk = Split(hash(remember.StateWicId).ToString, ",")
                     remember.BenefitsIssuanceSet(0).PackageSize = chunk(0).ToString
                     remember.BenefitsIssuanceSet(0).OverrideReason = chunk(1).ToString
