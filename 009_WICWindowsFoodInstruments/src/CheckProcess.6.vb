@@ -199,6 +199,7 @@ Partial Public Class CheckProcess
                     ProratedItemErrMsg.Append(vbCrLf & "REASON: The system cannot prorate the quantity " & CStr(CurrentBenefitItem.PrescribedQuantity) & " for the """ & CurrFoodItem.Description & """ in the participant's food prescription." & vbCrLf & "Please update the quantity of the food item before issuing benefits for the participant.")
                     If ProratedItemErrMsg.Length > 0 Then
                         MessageBox.Show(ProratedItemErrMsg.ToString, ISSUECHECKSTITLE, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        ProratedItemErrMsg.Length = 0
                     End If
 
                     ErrFoodInstrumentOccured = True
@@ -241,6 +242,7 @@ Partial Public Class CheckProcess
                         Case Else
                             FoodInstrumentIssuanceList.Clear()
                     End Select
+                    replaceFIDirectShip.Dispose()
                 End If
 
                 If Not FoodInstrumentIssuanceList Is Nothing AndAlso FoodInstrumentIssuanceList.Count > 0 Then
