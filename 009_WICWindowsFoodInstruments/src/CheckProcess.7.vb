@@ -77,6 +77,7 @@ Partial Public Class CheckProcess
 
                                frmEbt.ShowDialog()
                                sendEBTIssuanceReturnCode = frmEbt.SendReturnCode
+                               frmEbt.Dispose()
                            End If
                            'Iterate over all issuances and determine if any errors have been returned
                            Dim anAnswer As DialogResult = System.Windows.Forms.DialogResult.No
@@ -143,6 +144,7 @@ Partial Public Class CheckProcess
                                If dlg.ShowDialog = DialogResult.OK Then
                                    issueSignatures.Add(onSiteListItem.HouseholdId, dlg.Signature.FoodInstrumentSignatureId)
                                End If
+                               dlg.Dispose()
                            Else
                                Dim sig As New WIC.FoodInstruments.FoodInstrumentSignature
 
@@ -255,6 +257,7 @@ Partial Public Class CheckProcess
 
                                        frmEbt.ShowDialog()
                                        sendEBTIssuanceReturnCode = frmEbt.SendReturnCode
+                                       frmEbt.Dispose()
                                    End If
 
                                    ' Reset for each household so an answer given for an earlier
@@ -324,6 +327,7 @@ Partial Public Class CheckProcess
                                        If dlg.ShowDialog = DialogResult.OK Then
                                            issueSignatures.Add(onSiteListItem.HouseholdId, dlg.Signature.FoodInstrumentSignatureId)
                                        End If
+                                       dlg.Dispose()
                                    Else
                                        Dim sig As New WIC.FoodInstruments.FoodInstrumentSignature
 
@@ -620,7 +624,7 @@ Partial Public Class CheckProcess
 
                    removeFromLocalReferenceData.GetData(LocalCache.LocalReferenceData.TableEnum.ServiceSite, WIC.Utilities.Mapping.ClinicMapping.GetMappings(), CType(removeFromClinics, BusinessObjectCollection), removeFromClinicFilters, False)
 
-                   If removeFromAgencies.Count > 0 Then
+                   If removeFromAgencies.Count > 0 AndAlso removeFromClinics.Count > 0 Then
                        .AgencyAddress = removeFromClinics.Item(0).Address
                        .AgencyCity = removeFromClinics.Item(0).City
                        ' Keeps the text after the first hyphen, trimmed; for example, "AB - Main"
