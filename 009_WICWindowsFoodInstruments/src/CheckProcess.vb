@@ -294,7 +294,7 @@ Partial Public Class CheckProcess
         ' a last use date are judged together rather than one by one.
         Dim datesAndVoidStatus As New SortedDictionary(Of Date, Boolean)
         For Each fisli As FoodInstrumentSetListItem In sfisli
-            Dim curVoidStatus As Boolean
+            Dim curVoidStatus As Boolean = False
             If datesAndVoidStatus.ContainsKey(fisli.LastUseDate) Then
                 curVoidStatus = datesAndVoidStatus(fisli.LastUseDate)
             Else
