@@ -126,6 +126,7 @@ Public Class EBTIssuanceSender
     Public Sub New(ByVal clinicId As String, ByVal agencyId As String)
         mUsrAgencyID = agencyId
         mUsrClinicID = clinicId
+        LoadAllFoodDistributionItems()
     End Sub
 
     ''' <summary>
