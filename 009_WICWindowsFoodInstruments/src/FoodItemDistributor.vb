@@ -196,7 +196,7 @@ Public Class FoodItemDistributor
         Dim iNumberOfMonths As Integer = 0
         TestDate = StartTime
 
-        If TestDate >= EndTime Then
+        If TestDate > EndTime Then
             iNumberOfMonths = 1
         End If
 

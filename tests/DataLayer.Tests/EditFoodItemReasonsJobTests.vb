@@ -33,4 +33,15 @@ Public Class EditFoodItemReasonsJobTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' F1 Food Prescription > Estimated Distribution (009 frmEstimatedDistribution): a time frame that starts and ends on
+    ''' the same day is one month, so a prescription of 4 is given once.
+    ''' </summary>
+    <Fact>
+    Public Sub ATimeFrameOfOneDayIsDistributedAsOneMonth()
+        Dim distributor As New FoodItemDistributor(Today, Today)
+        distributor.DetermineDistribution(4, WIC.Common.Enums.FoodItemDistribution.RoundFl, 1)
+        Assert.Equal({4D}, distributor.Quantities.Values.ToArray())
+    End Sub
+
 End Class
