@@ -405,7 +405,7 @@ Public Class FoodPrescriptionVerifier
             ' Reached when no limit lowered the no-special-Rx quantity, or when a category special
             ' Rx lets the original quantity through.
             Dim pfi As FoodPrescriptionItem = mFP.FindFoodPrescriptionItem(fooditemid, True)
-            pfi.ItemQuantity = WithoutSRXReduceTo
+            pfi.ItemQuantity = OriginalQty
             Return ""
         End If
 
