@@ -148,8 +148,7 @@ Public Class frmEditFoodItem
             If objFoodItem.BaseFoodCategoryId = BaseFoodCategoryFormula Then
                 'get the formula for the food item
                 objFormula = mFoodInfo.GetFoodItemFormula(FoodPrescriptionItem.FoodItemId)
-                ' When no formula record is found, the date controls keep their designer state,
-                ' which does not set Enabled.
+                ' When no formula record is found, the date controls are disabled.
                 If Not objFormula Is Nothing Then
                     If objFormula.FormulaType = FormulaTypeSpecial Then
                         'enable the controls for entering special prescriptions
@@ -167,6 +166,10 @@ Public Class frmEditFoodItem
                         uccStartDate.Enabled = False
                         uccEndDate.Enabled = False
                     End If
+                Else
+                    'disable the controls for entering special prescriptions
+                    uccStartDate.Enabled = False
+                    uccEndDate.Enabled = False
                 End If
             Else
                 ' For items that are not formula, the date fields are editable only when the item
