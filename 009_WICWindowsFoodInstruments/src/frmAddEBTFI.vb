@@ -196,6 +196,11 @@ Public Class frmAddEBTFI
                     End If
                     SetIssanceAndPackageSizeControls(mSplitPackageSize)
 
+                    lblFDTU_1.Text = mFirstIssuanceFDTU.ToString("MM/dd/yyyy")
+                    uccLDTU_1.Value = mFirstIssuanceLDTU
+                    lblFDTU.Text = mSecondIssuanceFDTU.ToString("MM/dd/yyyy")
+                    uccLDTU.Value = mSecondIssuanceLDTU
+
                     ' Any of these conditions leaves issuance 2 without a usable range, so it
                     ' is unchecked and its date controls are cleared and disabled.
                     If mSecondIssuanceLDTU <= mSecondIssuanceFDTU Or mSecondIssuanceFDTU <= mFirstIssuanceFDTU.AddDays(1) Or mSecondIssuanceLDTU = mFirstIssuanceLDTU Or mSecondIssuanceFDTU > mSecondIssuanceLDTU Then
@@ -206,11 +211,6 @@ Public Class frmAddEBTFI
                         uccLDTU.Value = DBNull.Value
                         uccLDTU.Enabled = False
                     End If
-
-                    lblFDTU_1.Text = mFirstIssuanceFDTU.ToString("MM/dd/yyyy")
-                    uccLDTU_1.Value = mFirstIssuanceLDTU
-                    lblFDTU.Text = mSecondIssuanceFDTU.ToString("MM/dd/yyyy")
-                    uccLDTU.Value = mSecondIssuanceLDTU
                 Else
                     'Defect 5755
                     Dim pkgSize As String = cp.GetPackageSize(mNewFDTU, mNewLDTU, mParticipant.Certification.WicStatusCode)
@@ -228,7 +228,7 @@ Public Class frmAddEBTFI
                     End Select
                 End If
                 cp = Nothing
-            Else
+            ElseIf mLoadFormOK Then
                 Dim reason As String = ""
                 ' The order matters. addSetAlreadyIssued is tested before the FDTU check
                 ' because fiSetInfo is only loaded when no add set was issued.
@@ -389,11 +389,11 @@ Public Class frmAddEBTFI
                         ' below sees the new one.
                         Participant.FoodPrescriptions = Instance.FoodInstrumentServiceAgent().GetFoodPrescriptions(Participant.StateWicId, Date.Today, Participant.Member.DateOfBirth)
                         Me.Participant = prescriptionForm.Participant
-                        prescriptionForm.Dispose()
                     End If
+                    prescriptionForm.Dispose()
                 Else
                     MsgBox(mResourceManager.GetString(ResourceManager.MessageIdEnum.CustomMessage1).Replace _
-                     ("#MSG#", NoPermissionToAdd), MsgBoxStyle.Exclamation, Me.ParentForm.Text)
+                     ("#MSG#", NoPermissionToAdd), MsgBoxStyle.Exclamation, Me.Text)
                 End If
 
             Else ' must be in edit mode
@@ -419,15 +419,15 @@ Public Class frmAddEBTFI
                         result = prescriptionForm.ShowDialog
                         If result = System.Windows.Forms.DialogResult.OK Then
                             Participant.FoodPrescriptions = Instance.FoodInstrumentServiceAgent().GetFoodPrescriptions(Participant.StateWicId, Date.Today, Participant.Member.DateOfBirth)
-                            prescriptionForm.Dispose()
 
                         End If
+                        prescriptionForm.Dispose()
                     Else
                         MsgBox("Food Prescription with an Effective Date of today could not be found.", MsgBoxStyle.Critical, Me.Text)
                     End If
                 Else
                     MsgBox(mResourceManager.GetString(ResourceManager.MessageIdEnum.CustomMessage1).Replace _
-                     ("#MSG#", NoPermissionToEdit), MsgBoxStyle.Exclamation, Me.ParentForm.Text)
+                     ("#MSG#", NoPermissionToEdit), MsgBoxStyle.Exclamation, Me.Text)
                 End If
             End If
 
