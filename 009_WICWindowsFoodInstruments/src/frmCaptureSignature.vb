@@ -100,12 +100,12 @@ Public Class frmCaptureSignature
 
                         Dim minFINumber As String
                         Dim maxFINumber As String
+                        fSet.FoodInstruments.Sort("SerialNo", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
+
                         ' Each set must hold at least one food instrument for these indexes to
                         ' exist.
                         minFINumber = fSet.FoodInstruments(0).SerialNo
                         maxFINumber = fSet.FoodInstruments(fSet.FoodInstruments.Count - 1).SerialNo
-
-                        fSet.FoodInstruments.Sort("SerialNo", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
 
                         Dim textBuilder As New System.Text.StringBuilder
                         textBuilder.Append(Format(fSet.FirstUseDate, "MM/dd/yyyy"))
