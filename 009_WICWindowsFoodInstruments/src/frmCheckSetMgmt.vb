@@ -489,11 +489,10 @@ Partial Public Class frmCheckSetMgmt
                             Participant.FoodPrescriptions = Instance.FoodInstrumentServiceAgent.GetFoodPrescriptions( _
                                 Participant.StateWicId, Today, Participant.Member.DateOfBirth)
                             Participant = frm.Participant
-
-                            'Close and dispose of Modal Form Object
-                            frm.Dispose()
                         End If
                     End If
+                    'Close and dispose of Modal Form Object
+                    frm.Dispose()
                 End If
 			Else
 
@@ -519,10 +518,9 @@ Partial Public Class frmCheckSetMgmt
                         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                             Participant.FoodPrescriptions = Instance.FoodInstrumentServiceAgent.GetFoodPrescriptions(Participant.StateWicId, _
                                 Today, Participant.Member.DateOfBirth)
-
-                            'Close and dispose of Modal Form Object
-                            frm.Dispose()
                         End If
+                        'Close and dispose of Modal Form Object
+                        frm.Dispose()
                     Else
                         MsgBox("Food Prescription with an Effective Date of today could not be found.", MsgBoxStyle.Critical, Me.Text)
                     End If
@@ -567,6 +565,7 @@ Partial Public Class frmCheckSetMgmt
                 Dim dlgResult As DialogResult
 
                 dlgResult = frm_Signature.ShowDialog()
+                frm_Signature.Dispose()
 
                 If dlgResult = System.Windows.Forms.DialogResult.OK Then
 
