@@ -799,6 +799,8 @@ Public Class frmChecksIssuance
                 CheckForProratedItems()
                 Me.DisplayBenefits()
                 SyncCheckTreeNodesToDate(mCheckProcess.SuggestedCutoffDate)
+            Else
+                frmChecksEditFirst.Dispose()
             End If
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
@@ -1021,7 +1023,6 @@ Public Class frmChecksIssuance
                 If beforeFoodInstrumentIssuanceList.Count > 0 Then
                     mCheckProcess.PrepareForPrint(beforeFoodInstrumentIssuanceList)
                     mCheckProcess.PrintFoodInstruments(True)
-                    mBenefitsIssued = True
                 End If
             End If
         Catch ex As Exception
@@ -1259,6 +1260,7 @@ Public Class frmChecksIssuance
                     For Each bi As BenefitsIssuanceItem In benefitsSet.BenefitsIssuanceItems
 
                         Dim foodItem As FoodItem = mFoodInfo.GetFoodItem(bi.FooditemID)
+                        itemType = 0
 
                         If benefitsSet.PackageSize <> "0" Then
                             If bi.CanProrate Then
@@ -1455,6 +1457,7 @@ Public Class frmChecksIssuance
         tvChecks.ImageList = imgListTreeView
 
         tvChecks.UseFlatMode = Infragistics.Win.DefaultableBoolean.True
+        mBenefitCount = 0
 
         If mMemberIssuanceList.Count > 0 Then
             EnableControls(True, True)
@@ -1583,7 +1586,7 @@ Public Class frmChecksIssuance
             mMemberIssuanceList.Sort("SortOrder", SortDirection.Ascending)
             tvChecks.ExpandAll()
         End If
-        If tvChecks.Nodes.Count < 0 Then
+        If tvChecks.Nodes.Count = 0 Then
             EnableControls(False, True)
 
             Dim subnode As UltraTreeNode
