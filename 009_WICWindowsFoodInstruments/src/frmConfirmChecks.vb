@@ -278,6 +278,7 @@ Public Class frmConfirmChecks
                 ' so this dialog closes with OK either way.
                 If FIList.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 End If
+                FIList.Dispose()
 
             Else
 
@@ -393,7 +394,11 @@ Public Class frmConfirmChecks
             cboVoidReason.SelectedIndex = -1
 
         Catch ex As System.Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            If Me.ParentForm Is Nothing Then
+                HandleException(ex, Me.Text)
+            Else
+                CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            End If
         End Try
     End Sub
 
