@@ -135,6 +135,7 @@ Public Class frmDirectShipmentItemRedemption
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
+            e.Cancel = True
         End Try
 
     End Sub
@@ -284,10 +285,21 @@ Public Class frmDirectShipmentItemRedemption
                     SortColumn = dgvDirectShipmentItems.Columns(ht.ColumnIndex)
                 End If
 
+                Dim changedIds As New List(Of String)
+                For Each row As DataGridViewRow In dgvDirectShipmentItems.Rows
+                    If CType(row.Cells(ColHasChanges).Value, Boolean) Then changedIds.Add(CStr(row.Cells(ColFoodInstrumentId).Value))
+                Next
                 DirectShippedItems.Sort(SortColumn.Name, SortDirection)
                 ' The grid is rebound after sorting so it shows the new order of the collection.
                 dgvDirectShipmentItems.DataSource = DirectShippedItems
                 dgvDirectShipmentItems.Refresh()
+                ' The unbound change flags are set again on the rows of the same instruments.
+                For Each row As DataGridViewRow In dgvDirectShipmentItems.Rows
+                    Dim flagged As Boolean = changedIds.Contains(CStr(row.Cells(ColFoodInstrumentId).Value))
+                    If Not row.IsNewRow AndAlso CType(row.Cells(ColHasChanges).Value, Boolean) <> flagged Then
+                        row.Cells(ColHasChanges).Value = flagged
+                    End If
+                Next
                 Dim dgvCol As DataGridViewColumn
                 For Each dgvCol In dgvDirectShipmentItems.Columns
                     dgvCol.HeaderCell.SortGlyphDirection = SortOrder.None
@@ -725,17 +737,16 @@ Public Class frmDirectShipmentItemRedemption
                     newPaidDate = CType(r.Cells(ColPaidDate).Value, Date)
                 End If
 
-                ' Mid with start 2 drops the first character whatever it is, so a stored amount
-                ' must lead with the dollar sign; "$12.50" is saved as "12.50".
+                ' Any dollar sign is removed; "$12.50" and "12.50" are both saved as "12.50".
                 If r.Cells(ColPaidAmount).Value Is Nothing OrElse r.Cells(ColPaidAmount).Value.ToString = String.Empty Then
                     newAmount = String.Empty
                 Else
                     'Drop the dollar sign
-                    newAmount = Mid(r.Cells(ColPaidAmount).Value.ToString, 2)
+                    newAmount = Replace(r.Cells(ColPaidAmount).Value.ToString, "$", "")
                 End If
 
                 Dim fi As FoodInstrument = Instance.FoodInstrumentServiceAgent().GetFoodInstrumentByID(CStr(r.Cells(ColFoodInstrumentId).Value))
-                If fi IsNot Nothing AndAlso fi.PaidDate <> newPaidDate Or fi.PaidAmount <> newAmount Then
+                If fi IsNot Nothing AndAlso (fi.PaidDate <> newPaidDate OrElse fi.PaidAmount <> newAmount) Then
                     ' Each changed row is saved on its own in a one-item collection, so rows
                     ' before a failing row stay saved.
                     fi.PaidDate = newPaidDate
