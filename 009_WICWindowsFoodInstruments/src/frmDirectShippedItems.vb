@@ -460,7 +460,7 @@ Public Class frmDirectShippedItems
                             ' applies to all instruments merged into that group.
                             If foodInstrumentSet.StateWicId = directShipedItem.StateWicId And foodInstrumentSet.FirstUseDate = directShipedItem.FDTU Then
                                 For Each foodInstrument As FoodInstrument In foodInstrumentSet.FoodInstruments
-                                    If foodInstrument.FoodInstrumentItems(0).DistributionItemId = directShipedItem.DistributionItemID Then
+                                    If foodInstrument.DeliverySystemType = WIC.Common.Enums.DeliverySystemType.DirectShipment AndAlso foodInstrument.FoodInstrumentItems.Count > 0 AndAlso foodInstrument.FoodInstrumentItems(0).DistributionItemId = directShipedItem.DistributionItemID Then
                                         If directShipedItem.DirectShip Then
                                             foodInstrument.ShipTo = directShipedItem.ShipTo
                                             foodInstrument.ShipToAddress = directShipedItem.ShipToAddress
@@ -483,7 +483,8 @@ Public Class frmDirectShippedItems
                                             ' delivery type of the service site. Codes other than
                                             ' 0 to 3 become Check.
                                             Dim checkproccess As New CheckProcess(mClinicID, mAgencyID)
-                                            Select Case checkproccess.GetIssuanceTypeFromServiceSite(Participant.Member.AgencyId, Participant.Member.ClinicId)
+                                            Dim itemParticipant As Participant.Participant = WIC.ServiceAgents.Instance.ParticipantServicesAgent.GetParticipant(directShipedItem.StateWicId)
+                                            Select Case checkproccess.GetIssuanceTypeFromServiceSite(itemParticipant.Member.AgencyId, itemParticipant.Member.ClinicId)
                                                 Case 0
                                                     foodInstrument.DeliverySystemType = WIC.Common.Enums.DeliverySystemType.Check
                                                 Case 1
