@@ -116,9 +116,10 @@ Public Class frmEBTBenefitIssuanceReport
             If existingDateDict.Keys.Contains(row.dtLDTU) = False Then
                 Dim minStartDateInt As String = "LDTU='" & row.LDTU & "'"
                 ' The label uses the earliest PrintedFDTU among all rows with this LDTU, across
-                ' every member. If every such row has a null PrintedFDTU, Compute returns DBNull
-                ' and the conversion to Date throws.
-                Dim minStartDate As Date = tblAggregated.Compute("min(PrintedFDTU)", minStartDateInt)
+                ' every member. If every such row has a null PrintedFDTU, the row's own FDTU is
+                ' used instead.
+                Dim minStartObj As Object = tblAggregated.Compute("min(PrintedFDTU)", minStartDateInt)
+                Dim minStartDate As Date = If(IsDBNull(minStartObj), row.dtFDTU, CDate(minStartObj))
                 Dim existingMonthDesc As String = MonthDesc(minStartDate, row.dtLDTU)
                 existingDateDict.Add(row.dtLDTU, existingMonthDesc)
             End If
@@ -139,7 +140,8 @@ Public Class frmEBTBenefitIssuanceReport
             ' Unlike the shared period label, each member's detail row starts at that member's own
             ' earliest PrintedFDTU for the period.
             Dim zFilter As String = "StateWICID='" & row.StateWICID & "' and LDTU='" & row.LDTU & "'"
-            Dim minStartDate As Date = tblAggregated.Compute("min(PrintedFDTU)", zFilter)
+            Dim minStartObj As Object = tblAggregated.Compute("min(PrintedFDTU)", zFilter)
+            Dim minStartDate As Date = If(IsDBNull(minStartObj), row.dtFDTU, CDate(minStartObj))
             Dim monthText As String = MonthDesc(minStartDate, row.dtLDTU)
             ' The two-digit year of the start date is prepended to the detail label.
             monthText = minStartDate.ToString("yy") & monthText
