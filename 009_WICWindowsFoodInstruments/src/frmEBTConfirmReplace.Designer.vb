@@ -85,6 +85,7 @@ Partial Class frmEBTConfirmReplace
         '
         'btnClose
         '
+        Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnClose.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnClose.Location = New System.Drawing.Point(608, 424)
         Me.btnClose.Name = "btnClose"
