@@ -715,7 +715,7 @@ Public Class frmEBTIssuance
 
                 ' Only dgvIssuance1 (the first issuance period) allows on-site redemption. It is
                 ' also blocked once the status label shows a successful send.
-                If CType(CType(sender, DataGridView).SelectedRows(0).Cells(dgvcols.AllowClnRdmptn).Value, Boolean) AndAlso lblStatusMsg.Text <> EBTStatusMsgSuccess Then
+                If CType(sender, DataGridView).SelectedRows.Count > 0 AndAlso CType(CType(sender, DataGridView).SelectedRows(0).Cells(dgvcols.AllowClnRdmptn).Value, Boolean) AndAlso lblStatusMsg.Text <> EBTStatusMsgSuccess Then
 
                     ' Compares months only, so in January a printed FDTU in December also
                     ' qualifies.
@@ -933,7 +933,7 @@ Public Class frmEBTIssuance
 #End Region
     Private Sub cbSvcSiteRdmptnParticipant_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSvcSiteRdmptnParticipant.SelectedIndexChanged
         ' Guards the selection change made while the grids are still empty.
-        If dgvIssuance1.RowCount > 0 Then
+        If dgvIssuance1.SelectedRows.Count > 0 Then
             SetServiceSiteRedemptionQuantityMaxValue(SelectedParticipant.StateWicId, dgvIssuance1.SelectedRows(0).Cells(dgvcols.FoodDistId).Value.ToString)
         End If
     End Sub
