@@ -194,7 +194,7 @@ Public Class frmEBTIssuancetoVoid
                     Case WIC.Common.Utilities.EBTIssuanceReturnCode.OtherError
                         temp = "Unknown Error"
                 End Select
-                MsgBox("Unable to void issuance (" & ErrorType & ").", MsgBoxStyle.OkOnly, Text)
+                MsgBox("Unable to void issuance (" & ErrorType & "). " & temp, MsgBoxStyle.OkOnly, Text)
             End If
         Catch ex As System.Exception
             HandleException(ex, Text)
