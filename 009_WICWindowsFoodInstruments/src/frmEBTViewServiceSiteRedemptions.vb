@@ -186,7 +186,7 @@ Public Class frmEBTViewServiceSiteRedemptions
                         .RecipientLastName = CStr(IIf(String.IsNullOrEmpty(redemption.RecipientLastName), "", redemption.RecipientLastName))
                         .FoodItemCategoryCode = CStr(IIf(String.IsNullOrEmpty(redemption.FoodItemCategory), "", redemption.FoodItemCategory))
                         .FoodItemCategoryName = CStr(IIf(String.IsNullOrEmpty(redemption.FoodItemCategoryName), "", redemption.FoodItemCategoryName))
-                        .FoodItemSubcategoryCode = CStr(IIf(String.IsNullOrEmpty(redemption.FoodItemSubcategoryName), "", redemption.FoodItemSubcategory))
+                        .FoodItemSubcategoryCode = CStr(IIf(String.IsNullOrEmpty(redemption.FoodItemSubcategory), "", redemption.FoodItemSubcategory))
                         .FoodItemSubcategoryName = CStr(IIf(String.IsNullOrEmpty(redemption.FoodItemSubcategoryName), "", redemption.FoodItemSubcategoryName))
                         .FoodItemId = CStr(IIf(String.IsNullOrEmpty(CStr(redemption.FoodItemId)), "", redemption.FoodItemId))
                         .FoodItemDescription = CStr(IIf(String.IsNullOrEmpty(redemption.FoodItemDescription), "", redemption.FoodItemDescription))
@@ -381,6 +381,7 @@ Public Class frmEBTViewServiceSiteRedemptions
             ' Search handles its own exceptions, so this outer handler catches only what escapes
             ' them.
             Search()
+            If bwSearch.CancellationPending Then e.Cancel = True
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
         End Try
