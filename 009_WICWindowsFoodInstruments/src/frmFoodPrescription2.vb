@@ -496,7 +496,7 @@ Public Class frmFoodPrescription2
 
         Dim dv As New DataView(mCalcInput.Limits, strFilter, "foodItemID", DataViewRowState.CurrentRows)
 
-        Dim fpia As New frmFoodPrescriptionAddItem(mParticipant, mCalcInput, FormulaQty, HasBabyFood, "", mIsComplianceBuy)
+        Using fpia As New frmFoodPrescriptionAddItem(mParticipant, mCalcInput, FormulaQty, HasBabyFood, "", mIsComplianceBuy)
 
         If fpia.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             mIsFoodPrescriptionChanged = True
@@ -567,6 +567,7 @@ Public Class frmFoodPrescription2
 
             RefreshMilkDisplay()
         End If
+        End Using
     End Sub
     Private Sub RemoveBabyFoodFromGrid()
         Dim lst As New List(Of DataGridViewRow)
@@ -652,7 +653,7 @@ Public Class frmFoodPrescription2
                 ' This runs after CheckQuantitiesOK, which may have removed every row. In that
                 ' case Verify fails on the at-least-one-item rule.
                 Verify()
-                SaveGrid()
+                If Not SaveGrid() Then Exit Sub
 
                 RefreshMilkDisplay()
 
@@ -1010,6 +1011,7 @@ Public Class frmFoodPrescription2
             mFoodPrescription = ServiceAgents.Instance.FoodInstrumentServiceAgent.SaveFoodPrescription(mFoodPrescription)
             CascadeFormulaChangesToFutureFoodRX(fpiDelList, FPIDeleteList, fpiModList)
         End If
+        Return True
     End Function
     ''' <summary>
     ''' Every item must carry the header's date and StateWicId before saving, including items copied
@@ -1063,7 +1065,7 @@ Public Class frmFoodPrescription2
                     End If
                 Next
                 'IR 1461 Delete And ADd did not work for this part
-                For Each fpri As FoodPrescriptionItem In FoodPrescription.FoodPrescriptionItems
+                For Each fpri As FoodPrescriptionItem In prx.FoodPrescriptionItems
                     Dim fi As FoodItem = mFoodInfo.GetFoodItem(fpri.FoodItemId)
 
                     If fi.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
@@ -1153,6 +1155,7 @@ Public Class frmFoodPrescription2
         Dim dQty As Decimal = dgr.Cells(dgvCols.Qty).Value
         Dim fed As New frmEstimatedDistribution(mParticipant, fi, mCertEndDate, mFoodPrescription, mIsComplianceBuy, mIsInvokedFromIssueChecks, dQty)
         fed.ShowDialog()
+        fed.Dispose()
     End Sub
 
     Private Sub ShowLimitInfoDebugForm()
@@ -1180,6 +1183,7 @@ Public Class frmFoodPrescription2
         Dim fire As New frmFoodPrescriptionLimitDetails(Me.Icon, dgr.Cells(dgvCols.LimitDesc).Value, fi, mCalcInput, rrd, fic, dgr.Cells(dgvCols.UoM).Value)
 
         fire.ShowDialog()
+        fire.Dispose()
     End Sub
 
     ''' <summary>
