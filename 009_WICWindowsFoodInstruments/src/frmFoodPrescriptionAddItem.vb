@@ -167,7 +167,7 @@ Public Class frmFoodPrescriptionAddItem
         'KEY = FoodItemId     VALUE= Calculator
         Dim dicOfCalculatorForListView As New Dictionary(Of Integer, FoodItemCalculator2)
         Dim dicOfCalculatorForSort As New Dictionary(Of Integer, FoodItemCalculator2)
-        Dim sdicFoodItems As New SortedDictionary(Of Integer, Integer)
+        Dim sdicFoodItems As New List(Of KeyValuePair(Of Integer, Integer))
 
         Dim fic As FoodItemCalculator2
         Dim fi As FoodItem
@@ -189,7 +189,7 @@ Public Class frmFoodPrescriptionAddItem
             ' prescribed amount still appears.
             If fic.MaxQty > 0 Or fic.MaxRX > 0 Then 'this value must be greater than zero OR HAVE an RX > 0
                 'only add the food to the collection of foods if it is non-zero
-                sdicFoodItems.Add(fi.SortOrder, m.FOODITEMID)
+                sdicFoodItems.Add(New KeyValuePair(Of Integer, Integer)(fi.SortOrder, m.FOODITEMID))
                 dicOfCalculatorForSort.Add(m.FOODITEMID, fic)
             End If
 
@@ -199,7 +199,7 @@ Public Class frmFoodPrescriptionAddItem
 
             ' The list-view dictionary is filled in SortOrder order, and the tree nodes are added
             ' in that same order.
-            For Each sortedPair As KeyValuePair(Of Integer, Integer) In sdicFoodItems
+            For Each sortedPair As KeyValuePair(Of Integer, Integer) In sdicFoodItems.OrderBy(Function(p) p.Key)
                 Dim foodItemId As Integer = sortedPair.Value
                 Dim fic2 As FoodItemCalculator2 = Nothing
                 If dicOfCalculatorForSort.TryGetValue(foodItemId, fic2) Then
@@ -331,7 +331,7 @@ Public Class frmFoodPrescriptionAddItem
 
         If dicFIC.Keys.Count > 0 Then
 
-            Dim fpsf As New frmFoodPrescriptionSelectFormula(Me.Icon, mParticipant, mCalcInput.targetDate, mCalcInput.Limits, mFormulaQty, mHasBabyFood, WIC.Common.Enums.BaseFoodCategory.Formula)
+            Using fpsf As New frmFoodPrescriptionSelectFormula(Me.Icon, mParticipant, mCalcInput.targetDate, mCalcInput.Limits, mFormulaQty, mHasBabyFood, WIC.Common.Enums.BaseFoodCategory.Formula)
 
             fpsf.PrescriptionDate = mCalcInput.targetDate
 
@@ -356,6 +356,7 @@ Public Class frmFoodPrescriptionAddItem
                 blnAdded = True
                 mSpecRx = fpsf.SPecRX
             End If
+            End Using
 
 
             If blnAdded Then
