@@ -158,13 +158,13 @@ Public Class frmFoodPrescriptionEditItem
                     End If
                     If specRxfound Then
                         ' The current mSpecRx is passed in and may be Nothing.
-                        Dim FormSpecRxItem As New frmFoodPrescriptionItemSpecRX(Me.mSpecRx, mCertEndDate, mFIC.CalcInput.targetDate)
+                        Using FormSpecRxItem As New frmFoodPrescriptionItemSpecRX(Me.mSpecRx, mCertEndDate, mFIC.CalcInput.targetDate)
                         If FormSpecRxItem.ShowDialog() = DialogResult.OK Then
                             Me.mSpecRx = FormSpecRxItem.SpecRx
                             Me.lblStartDate.Text = mSpecRx.StartDate.ToString("MM/dd/yyyy")
                             Me.lblEndDate.Text = mSpecRx.EndDate.ToString("MM/dd/yyyy")
 
-                            Me.lblPhysician.Text = If(SpecRx.PhysicansName.ToString = "", "N/A", SpecRx.PhysicansName)
+                            Me.lblPhysician.Text = If(SpecRx.PhysicansName Is Nothing OrElse SpecRx.PhysicansName.ToString = "", "N/A", SpecRx.PhysicansName)
                             RefreshReasons()
                         Else
                             ' Cancelling the entry dialog pulls the quantity back to the
@@ -172,6 +172,7 @@ Public Class frmFoodPrescriptionEditItem
                             ' threshold does not prompt.
                             nupQuantity.Value = SpecRXThreshold
                         End If
+                        End Using
                     Else
                         ' The existing item's dates, reasons, verbal flag and physician are copied
                         ' into a new SpecialRXInfo, so later edits here do not touch fpi.
@@ -187,7 +188,7 @@ Public Class frmFoodPrescriptionEditItem
                         mSpecRx.ReasonGivenVerbally = fpi.ReasonGivenVerbally
                         mSpecRx.PhysicansName = fpi.PhysicansName
 
-                        Me.lblPhysician.Text = If(fpi.PhysicansName.ToString = "", "N/A", fpi.PhysicansName)
+                        Me.lblPhysician.Text = If(fpi.PhysicansName Is Nothing OrElse fpi.PhysicansName.ToString = "", "N/A", fpi.PhysicansName)
 
                     End If
                 Else
