@@ -151,6 +151,7 @@ Public Class frmFoodPrescriptionItemSpecRX
                 mRulesBroken.Add(Rule.LevelTypeEnum.Fail, "Start date must be equal to or greater than the prescription date.", "", CType(uccStartDate.Tag, String))
             ElseIf mCertEndDate <> Date.MinValue Then 'Only verify this if the end date has been set.
                 If uccStartDate.Value > mCertEndDate Then
+                    mRulesBroken.Add(Rule.LevelTypeEnum.Fail, "Start date must be equal to or less than the certification end date.", "", CType(uccStartDate.Tag, String))
                 End If
             End If
 
@@ -178,8 +179,8 @@ Public Class frmFoodPrescriptionItemSpecRX
         With Me
             If lstReason.Enabled = True Then
                 If lstReason.SelectedItems.Count > 0 Then
-                    ' ReasonCodes is created only when the first reason is about to be added.
-                    If mSpecRX.ReasonCodes Is Nothing Then mSpecRX.ReasonCodes = New FoodPrescriptionItemReasons
+                    ' ReasonCodes is created anew so that it holds only the reasons selected now.
+                    mSpecRX.ReasonCodes = New FoodPrescriptionItemReasons
                     mSpecRX.StartDate = uccStartDate.Value
                     mSpecRX.EndDate = uccEndDate.Value
                     mSpecRX.ReasonGivenVerbally = chkVerbal.Checked
@@ -189,7 +190,7 @@ Public Class frmFoodPrescriptionItemSpecRX
                     For idx = 0 To lstReason.SelectedItems.Count - 1
                         reason = New FoodPrescriptionItemReason
                         reason.ReasonCode = CType(lstReason.SelectedItems.Item(idx), WIC.LocalCache.DictionaryListItem).ExternalID
-                        ' Reasons are appended to any codes already held in ReasonCodes.
+                        ' Reasons are added to the new ReasonCodes list.
                         mSpecRX.ReasonCodes.Add(reason)
                     Next
                 End If
