@@ -182,7 +182,7 @@ Public Class frmFoodPrescriptionLimitDetails
         ' "FX11-R3-10-MSMILKBY" that gives "FX11" -> "FX1", and mKeyX becomes "FXX", which is the
         ' key with its last character replaced by "X".
         mKey = mKey.Substring(0, mKey.Length - 1)
-        mKeyX = (mKey.Substring(0, mKey.Length - 1)) & "X"
+        mKeyX = If(mKey.Length > 0, (mKey.Substring(0, mKey.Length - 1)) & "X", mKey)
         ' Skipping the dropped character and the dash starts ft right after the first "-". For the
         ' example above, Substring(5) gives "R3-10-MSMILKBY".
         ft = desc.Substring(mKey.Length + 2)
