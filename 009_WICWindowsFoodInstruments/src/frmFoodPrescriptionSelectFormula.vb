@@ -447,6 +447,7 @@ Public Class frmFoodPrescriptionSelectFormula
         Try
             Dim specialRxNeeded As Boolean
 
+            mFoodPackage3 = mCalcInput.HasFoodPackageIII
             specialRxNeeded = mFoodPackage3 And DoesFoodPackage3RuleRequireMedialDocumentation()
             ' The radio handler keeps at most one list enabled. The calls for disabled or
             ' unselected lists return True without doing anything.
