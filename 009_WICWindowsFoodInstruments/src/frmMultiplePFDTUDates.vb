@@ -56,7 +56,7 @@ Public Class frmMultiplePFDTUDates : Inherits DRALENIA.BPDS.Windows.Forms.Form
 
                 ' The list holds text, so the chosen date is converted back from its MM/dd/yyyy
                 ' string.
-                mNewPFDTU = CDate(lstPFDTU.SelectedItems(0))
+                mNewPFDTU = DateTime.ParseExact(CStr(lstPFDTU.SelectedItems(0)), "MM/dd/yyyy", System.Globalization.CultureInfo.CurrentCulture)
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
             End If
