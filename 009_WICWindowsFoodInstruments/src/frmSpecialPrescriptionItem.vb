@@ -252,7 +252,7 @@ Public Class frmSpecialPrescriptionItem
             End If
 
         Catch oExcept As Exception
-            HandleException(oExcept, Me.Text)
+            Throw
         End Try
 
 
