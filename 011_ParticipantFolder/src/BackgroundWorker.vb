@@ -62,11 +62,12 @@ Public Class BackgroundWorker
 				delegateToInvoke.DynamicInvoke(args)
 			Else
 				Try
-					' Invoke blocks until the handler finishes on the owning thread. Only this
-					' path swallows exceptions; direct calls let them propagate, wrapped in
+					' Invoke blocks until the handler finishes on the owning thread. This path
+					' rethrows the handler's exceptions; direct calls let them propagate, wrapped in
 					' TargetInvocationException.
 					SynchronizeInvoke.Invoke(delegateToInvoke, args)
 				Catch ex As Exception
+					Throw
 				End Try
 			End If
 		Else
