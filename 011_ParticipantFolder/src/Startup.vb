@@ -18,11 +18,19 @@ Public Class Startup
 #Region " SetForegroundWindow "
     ' Activate current instance
     <DllImport("user32", EntryPoint:="OpenIcon", SetLastError:=True, CharSet:=CharSet.Ansi, ExactSpelling:=True)> _
+    Private Shared Function NativeOpenIcon(ByVal hwnd As IntPtr) As <MarshalAs(UnmanagedType.Bool)> Boolean
+    End Function
+
     Public Shared Function OpenIcon(ByVal hwnd As Long) As Long
+        Return If(NativeOpenIcon(New IntPtr(hwnd)), 1L, 0L)
     End Function
 
     <DllImport("user32", EntryPoint:="SetForegroundWindow", SetLastError:=True, CharSet:=CharSet.Ansi, ExactSpelling:=True)> _
+    Private Shared Function NativeSetForegroundWindow(ByVal hwnd As IntPtr) As <MarshalAs(UnmanagedType.Bool)> Boolean
+    End Function
+
     Public Shared Function SetForegroundWindow(ByVal hwnd As Long) As Long
+        Return If(NativeSetForegroundWindow(New IntPtr(hwnd)), 1L, 0L)
     End Function
 #End Region
 
@@ -47,15 +55,16 @@ Public Class Startup
 
         Try
             modDBHelper.SetSpriritRunMode()
-            Logger.Write("PF - Start - " & args(0))
             If args.Length > 0 Then
+                Logger.Write("PF - Start - " & args(0))
                 'SPR-3511: Maintain synchronization between parent and child folder
                 external_StateWicId = args(0)
                 WIC.Common.Utilities.SetApplicationMode(args)
                 'check is folder is opened or not
+                Dim restored As Boolean = False
                 Try
-                    ' Any failure here, including no entry for the ID, falls to the empty catch
-                    ' and a new folder opens normally.
+                    ' Any failure before the window is restored, including no entry for the ID,
+                    ' falls to the catch and a new folder opens normally.
                     obj = cache.Contents(external_StateWicId)
                     If obj Is Nothing = False Then
                         Dim handle As Long = obj.ToInt32()
@@ -63,6 +72,7 @@ Public Class Startup
                         ' Only when the existing window is restored does this process report it
                         ' and stop; otherwise it goes on to open a folder itself.
                         If var Then
+                            restored = True
                             Dim inputs As New List(Of String())
                             Dim input As String() = New String() {"@StateWicId", CStr(22), "8", external_StateWicId}
                             inputs.Add(input)
@@ -113,6 +123,7 @@ Public Class Startup
                         End If
                     End If
                 Catch ex As Exception
+                    If restored Then Throw
                     ' item not found
                 End Try
 
