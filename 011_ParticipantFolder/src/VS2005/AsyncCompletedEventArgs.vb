@@ -76,7 +76,8 @@ Public Class AsyncCompletedEventArgs
         ' If the Error property is not Nothing, the operation failed
         ' with an exception.
         If Not Me.Error Is Nothing Then
-            Throw New System.InvalidCastException
+            Throw New System.Reflection.TargetInvocationException( _
+            "An exception occurred during the operation.", Me.Error)
         End If
     End Sub
 
