@@ -313,7 +313,7 @@ Partial Public Class frmParticipantFolder
                 End If
 
                 ' if no income in current cert period, use the most recent income found in the past
-                If mParticipant.IncomeContacts.Count > 0 Then
+                If mParticipant.IncomeContacts IsNot Nothing AndAlso mParticipant.IncomeContacts.Count > 0 Then
 
                     ' sort by screening date
                     mParticipant.IncomeContacts.Sort("ScreenDate", SortDirection.Descending)
@@ -635,7 +635,7 @@ Partial Public Class frmParticipantFolder
                 .Item(0).ExceptionReason = bw.ExceptionReasonDescription
 
                 ' get adj contact from the db if income contacts exist
-                If mParticipant.IncomeContacts.Count > 0 AndAlso _
+                If mParticipant.IncomeContacts IsNot Nothing AndAlso mParticipant.IncomeContacts.Count > 0 AndAlso _
                   mParticipant.IncomeContacts.Item(0).MemberAdjEligibilityContact Is Nothing Then
 
 
@@ -654,7 +654,7 @@ Partial Public Class frmParticipantFolder
                 End If
 
                 ' obtain last applied adjunctive eligibility for dependent
-                If mParticipant.IncomeContacts.Count > 0 AndAlso _
+                If mParticipant.IncomeContacts IsNot Nothing AndAlso mParticipant.IncomeContacts.Count > 0 AndAlso _
                   mParticipant.IncomeContacts.Item(0).MemberAdjEligibilityContact IsNot Nothing Then
 
                     Dim MyProofCode As String = String.Empty
@@ -884,10 +884,10 @@ Partial Public Class frmParticipantFolder
                     ' Risk factor codes with no reference for this status are left out of the
                     ' list.
                     If Riskfactor.Count > 0 Then
-                        riskfactoractive.Append(Riskfactor(0).Description)
-                        If i < mParticipant.CertificationRiskFactors.Count - 1 Then
+                        If riskfactoractive.Length > 0 Then
                             riskfactoractive.Append(", ")
                         End If
+                        riskfactoractive.Append(Riskfactor(0).Description)
                     End If
                 Next
                 .Item(0).Riskfactors = riskfactoractive.ToString
