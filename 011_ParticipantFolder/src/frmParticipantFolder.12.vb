@@ -171,6 +171,7 @@ Partial Public Class frmParticipantFolder
                             If xx.AreThereApprovalUpdates Then
                                 Dim DiscrepancyForm As New WIC.Windows.Participant.frmExternalUpdateDiscrepancy(xx)
                                 Dim DiscrepancyFormResult As DialogResult = DiscrepancyForm.ShowDialog
+                                DiscrepancyForm.Dispose()
                                 If (DiscrepancyFormResult = DialogResult.Cancel) Then
                                     Me.Dispose()
                                     Exit Sub
@@ -496,8 +497,8 @@ Partial Public Class frmParticipantFolder
                     CtlDemographics.EbtHouseholdAccount = New EBTHouseholdAccount(New dsEBTHouseholdAccount, Environment.MachineName)
                     CtlDemographics.EbtHouseholdAccount.AddDemographicInfo(Me.mParticipant.Member.HouseholdId, Utilities.EBTHouseholdAccountActionCode.None, Me.mParticipant.Household.Telephone1, Me.mParticipant.Member.FirstName, Me.mParticipant.Member.MiddleInitial, Me.mParticipant.Member.LastName, Me.mParticipant.Household.MailAddress, "", Me.mParticipant.Household.MailCity, Me.mParticipant.Household.MailState, Me.mParticipant.Household.MailZip, Me.mParticipant.Member.DateOfBirth, Me.mParticipant.Member.ClinicId, CChar(Me.mParticipant.Household.LanguagePreferenceCode))
                 End If
-                ' This flag marks the Save or Verify call as coming from this menu. Finally does
-                ' not reset it, so an exception leaves it True.
+                ' This flag marks the Save or Verify call as coming from this menu. It is reset
+                ' after the call, and also when an exception occurs.
                 CtlDemographics.MiEBTHHDemoClicked = True
                 'TC-469
                 If ParticipantChanged(False) = True Then
@@ -511,6 +512,7 @@ Partial Public Class frmParticipantFolder
                 MsgBox(mResourceManager.GetString(5001).Replace("#MSG#", mResourceManager.GetString(5033)), MsgBoxStyle.Exclamation, MessageBoxCaption)
             End If
         Catch exp As Exception
+            CtlDemographics.MiEBTHHDemoClicked = False
             HandleException(exp, MessageBoxCaption)
         Finally
             Cursor = Cursors.Default
@@ -610,6 +612,7 @@ Partial Public Class frmParticipantFolder
                     ' mOriginalParticipant is reset to a copy of it, making it the new baseline.
                     mParticipant = .Participant
                     mOriginalParticipant = CType(.Participant.Copy, WIC.Participant.Participant)
+                    .Dispose()
 
                 End With
 
