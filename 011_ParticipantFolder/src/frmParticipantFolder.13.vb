@@ -571,7 +571,7 @@ Partial Public Class frmParticipantFolder
                     If CType(mParticipant.ChildBfStoppedReasons, DRALENIA.BPDS.BusinessObjectCollection).DeletedItems IsNot Nothing Then
                         If mParticipant.ChildBfStoppedReasons.Count > 0 Then
                             retval = True
-                            DisplayChangedValues(CType(mParticipant.MemberOtherInfo, DRALENIA.BPDS.BusinessObject), sb)
+                            sb.Append("*** WIC.Participant.ChildBfStoppedReasons" & ControlChars.NewLine & "Reasons stopped has been changed.")
                         End If
                     End If
                     If CType(mParticipant.ChildBfStoppedReasons, DRALENIA.BPDS.BusinessObjectCollection).DeletedItems IsNot Nothing Then
@@ -617,8 +617,9 @@ Partial Public Class frmParticipantFolder
                             sb.Append("*** WIC.Participant.OtherProgramContacts" & ControlChars.NewLine & "Other Program Contacts has been changed to nothing.")
                         End If
                     End If
+                End If
 
-                    'TFS 1116
+                'TFS 1116
                     'This is a response to user complaints to have Administrator/staff names clear from the log.
                     'Therefore, ignore the clinic staff changes if the GetClnDefaultStaffID setting is enabled.
                     If BusinessRules.GetClnDefaultStaffID AndAlso sb.Length >= 64 AndAlso sb.Length < 100 AndAlso sb.ToString.Substring(0, 64) = "*** WIC.Participant.Member" & ControlChars.NewLine & _
@@ -647,7 +648,6 @@ Partial Public Class frmParticipantFolder
                     Catch ex As Exception
                         'Ignore any errors in creating ShowChanges file.  It should never occur but left as a catch all....
                     End Try
-                End If
 
             End If
         Catch ex As Exception
@@ -698,8 +698,8 @@ Partial Public Class frmParticipantFolder
 
                     ' The duplicate check is case-insensitive and searches the whole log text, so
                     ' an identical change line is never appended twice.
-                    If InStr(sb.ToString, obj.FieldValues(index).PropertyName & " has been changed from " & oldValue & " to " & obj.GetValue(obj.FieldValues(index).PropertyName).ToString(), CompareMethod.Text) = 0 Then
-                        If obj.FieldValues(index).PropertyName Is Nothing OrElse obj.GetValue(obj.FieldValues(index).PropertyName).ToString().Trim() = "" Then
+                    If InStr(sb.ToString, obj.FieldValues(index).PropertyName & " has been changed from " & oldValue & " to " & Convert.ToString(obj.GetValue(obj.FieldValues(index).PropertyName)), CompareMethod.Text) = 0 Then
+                        If obj.FieldValues(index).PropertyName Is Nothing OrElse Convert.ToString(obj.GetValue(obj.FieldValues(index).PropertyName)).Trim() = "" Then
                             sb.Append(obj.FieldValues(index).PropertyName & " has been changed from " & oldValue & " to [Nothing]")
                         Else
                             sb.Append(obj.FieldValues(index).PropertyName & " has been changed from " & oldValue & " to " & obj.GetValue(obj.FieldValues(index).PropertyName).ToString())
