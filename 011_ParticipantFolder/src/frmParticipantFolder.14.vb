@@ -98,9 +98,8 @@ Partial Public Class frmParticipantFolder
             ElseIf Not Value.OriginalValue Is Nothing Then
                 ' Values are compared by their ToString text, so equal numbers with different text
                 ' count as changed. For example, Decimal 1.0 and 1.00 give "1.0" and "1.00". A
-                ' current value of Nothing with an original present would throw when ToString is
-                ' called on it.
-                If Not System.String.Equals(Value.OriginalValue.ToString(), obj.GetValue(Value.PropertyName).ToString()) Then
+                ' current value of Nothing with an original present counts as changed.
+                If obj.GetValue(Value.PropertyName) Is Nothing OrElse Not System.String.Equals(Value.OriginalValue.ToString(), obj.GetValue(Value.PropertyName).ToString()) Then
                     Return True
                 End If
             End If
