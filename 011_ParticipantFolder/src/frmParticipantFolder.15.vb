@@ -593,6 +593,7 @@ Partial Public Class frmParticipantFolder
 
                 Dim frmReports As New frmStateOfficeReportList
                 frmReports.ShowDialog()
+                frmReports.Dispose()
 
             Else
                 Dim reportsForm As New frmGenerateReports
@@ -669,6 +670,7 @@ Partial Public Class frmParticipantFolder
         Try
             Dim aboutWicForm As New frmAbout
             aboutWicForm.ShowDialog()
+            aboutWicForm.Dispose()
             aboutWicForm = Nothing
         Catch ex As Exception
             HandleException(ex, MessageBoxCaption)
