@@ -35,6 +35,7 @@ Partial Public Class frmParticipantFolder
         ' While the form is loading, the handler returns at once. This exit is outside the
         ' Try, so the handler stays attached and the Finally does not run.
         If mIsFormLoading Then
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -259,7 +260,7 @@ Partial Public Class frmParticipantFolder
                                                     Else
                                                         CtlHealthInformation.IsViewOnly = False
                                                     End If
-                                                    LoadParticipantHealthInformation()
+                                                    CtlHealthInformation.Participant = mParticipant
 
                                                 Else
                                                     If utcParticipantFolder.SelectedTab Is upcIncomeHistory.Tab Then
@@ -559,7 +560,7 @@ Partial Public Class frmParticipantFolder
                             For Each addedFoodInstrumentSet As FoodInstrumentSet In CType(addedFoodInstrumentSets, ArrayList)
 
                                 addSetFIS = Instance.FoodInstrumentServiceAgent.GetFoodInstrumentsByFoodInstrumentSetID(addedFoodInstrumentSet.FoodInstrumentSetID)
-                                If Not addSetFIS.AllUnpaidInstrumentsVoided Then
+                                If Not addSetFIS Is Nothing AndAlso Not addSetFIS.AllUnpaidInstrumentsVoided Then
                                     unpaidAddSets = True
                                     If mParticipant.Certification.AddSetId <> addedFoodInstrumentSet.FoodInstrumentSetID Then
                                         mParticipant.Certification.AddSetId = addedFoodInstrumentSet.FoodInstrumentSetID
