@@ -58,6 +58,7 @@ Partial Public Class frmParticipantFolder
         Catch ex As Exception
             Throw ex
         Finally
+            Me.Cursor = Cursors.Default
             householdMembers = Nothing
             incomeContactsCol = Nothing
             recentIncomeContacts = Nothing
@@ -224,6 +225,7 @@ Partial Public Class frmParticipantFolder
             HandleException(ex, MessageBoxCaption)
         Finally
             Me.Cursor = Cursors.Default
+            incomeCalculator.Dispose()
         End Try
 
     End Sub
@@ -629,8 +631,8 @@ mParticipant.Child.IsCurrentlyBreastfed AndAlso _
                         Exit For
                     End If
                 Next singleProcess
-                Me.Dispose()
             End If
+            Me.Dispose()
         Catch ex As Exception
             HandleException(ex, MessageBoxCaption)
         Finally
