@@ -189,7 +189,7 @@ Partial Public Class frmParticipantFolder
                 .Append(mResourceManager.GetString(10022))
                 .Append(vbCrLf)
                 .Append(invalidWicChecks.ToString)
-                .Append(mResourceManager.GetString(10023)).Replace("27", BusinessRules.GetAllowFutureBenefitsWithinDays)
+                .Append(mResourceManager.GetString(10023).Replace("27", CStr(BusinessRules.GetAllowFutureBenefitsWithinDays)))
             End With
             ' The warning is shown here, so callers get the message as a side effect of a True
             ' result.
@@ -726,7 +726,7 @@ Partial Public Class frmParticipantFolder
                     miProduceVocDocument.Enabled = False
                 End If
             ElseIf Participant.Certification IsNot Nothing Then
-                If certification.VOCCount >= 1 And certification.VOCCount < BusinessRules.GetVOCAllowedCount Then
+                If Participant.Certification.VOCCount >= 1 And Participant.Certification.VOCCount < BusinessRules.GetVOCAllowedCount Then
                     miProduceVocDocument.Enabled = True
                 Else
                     miProduceVocDocument.Enabled = False
