@@ -229,6 +229,7 @@ Partial Public Class frmParticipantFolder
         mHadPreviousEBTPending = False
 
         miIssueChecks.Text = "&Issue Benefits"
+        miIssueChecks.Enabled = True
 
         miParticipantActivities.Enabled = True
         'enable all participant activities that... lock process does not Disable
@@ -599,7 +600,7 @@ Partial Public Class frmParticipantFolder
 
         If Not IsNothing(mParticipant.PostPartumInfants) AndAlso mParticipant.PostPartumInfants.Count > 0 Then
             For Each infant As PostPartumInfant In mParticipant.PostPartumInfants
-                If infant.IsCurrentlyBreastfed And infant.BreastfeedingVerifiedDate = Date.Today Then
+                If infant.IsCurrentlyBreastfed And infant.BreastfeedingVerifiedDate < Date.Today Then
                     With sb
                         .Append(infant.StateWicId)
                         .Append(" ")
