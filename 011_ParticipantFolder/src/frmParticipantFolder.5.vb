@@ -544,11 +544,11 @@ Partial Public Class frmParticipantFolder
         End Try
     End Sub
     ''' <summary>
-    ''' Only the income calculator is turned off here. The income history control is set to enabled.
+    ''' Only the income calculator is turned off here. The income history control is flagged as disabled.
     ''' </summary>
     Private Sub DisableIncomeContact()
         Try
-            Me.ctlIncomeHistory.IsEnabled = True
+            Me.ctlIncomeHistory.IsEnabled = False
             Me.umeIncomeCalculator.Enabled = False
         Catch ex As Exception
             Throw ex
