@@ -116,12 +116,13 @@ Partial Public Class frmParticipantFolder
                                         mParticipant.PostpartumInfantBfStopReasons = New PostpartumInfantBfStopReasons
                                     End If
 
+                                    Dim removedStopReasons As New PostpartumInfantBfStopReasons
                                     If mParticipant.PostpartumInfantBfStopReasons IsNot Nothing Then
                                         ' Walk backwards because each pass removes the current
-                                        ' item. Each reason is deleted through the service
-                                        ' before it leaves the in-memory list.
+                                        ' item. Each reason is kept aside and is deleted through
+                                        ' the service only once the category change is accepted.
                                         For i As Integer = mParticipant.PostpartumInfantBfStopReasons.Count - 1 To 0 Step -1
-                                            ServiceAgents.Instance.ParticipantServicesAgent.DeletePostpartumInfantBfStopReason(mParticipant.PostpartumInfantBfStopReasons.Item(i))
+                                            removedStopReasons.Add(mParticipant.PostpartumInfantBfStopReasons.Item(i))
                                             mParticipant.PostpartumInfantBfStopReasons.Remove(mParticipant.PostpartumInfantBfStopReasons.Item(i))
                                         Next
                                     End If
@@ -139,6 +140,11 @@ Partial Public Class frmParticipantFolder
                                         mParticipant.Member.WicStatusCode = mOriginalParticipant.Member.WicStatusCode
                                         mParticipant.Certification.WicStatusCode = mOriginalParticipant.Certification.WicStatusCode
                                         mParticipant.Certification.EndDate = mOriginalParticipant.Certification.EndDate
+                                        mParticipant.PostpartumInfantBfStopReasons = removedStopReasons
+                                    Else
+                                        For i As Integer = 0 To removedStopReasons.Count - 1
+                                            ServiceAgents.Instance.ParticipantServicesAgent.DeletePostpartumInfantBfStopReason(removedStopReasons.Item(i))
+                                        Next
                                     End If
                                 End If
                             End If
