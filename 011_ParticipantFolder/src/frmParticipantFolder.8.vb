@@ -564,6 +564,7 @@ Partial Public Class frmParticipantFolder
                                     Me.CtlDemographics.lblTerminationReasonVal.Text = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.TerminationReasons, Vocdlg.Participant.Certification.TerminationReasonCode, False)
                                     Me.CtlDemographics.lblTerminationDateVal.Text = Format(Vocdlg.Participant.Certification.TerminationDate, "MM/dd/yyyy")
                                 Else
+                                    objCertification = WIC.ServiceAgents.Instance.ParticipantServicesAgent.GetCertification(Me.mParticipant.Certification.CertificationId)
                                     If objCertification.VOCCount < BusinessRules.GetVOCAllowedCount Then ' 675-If Participant has Closed/Expired/Ineligible certification and VOC2 does not exist
                                         miProduceVocDocument.Enabled = True
                                     Else
