@@ -121,6 +121,7 @@ Partial Public Class frmParticipantFolder
                     MsgBox(mResourceManager.GetString(WicResourceStrings.CallSupportCenterNumber). _
                         Replace("#MSG#", mResourceManager.GetString(WicResourceStrings.ResourcePermissionReviewCpaFollowup)), _
                         MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, MessageBoxCaption)
+                    frm.Dispose()
                 End If
             Else
                 frm.Dispose()
@@ -150,6 +151,8 @@ Partial Public Class frmParticipantFolder
                     .PreferredLanguage = Dictionary.GetListItemDescription(Dictionary.DictionaryCategoryEnum.PreferredLanguage, mParticipant.Household.LanguagePreferenceCode, False)
 
                     If .ShowDialog(Me) = DialogResult.OK Then
+                        frm.Dispose()
+                    Else
                         frm.Dispose()
                     End If
                 End With
@@ -397,6 +400,7 @@ Partial Public Class frmParticipantFolder
                                     Me.Close()
                                 End If
                             End If
+                            .Dispose()
                         End With
                         otherMembers = Nothing
 
