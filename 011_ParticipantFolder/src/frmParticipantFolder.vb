@@ -204,8 +204,8 @@ Partial Public Class frmParticipantFolder
 
 
 #Region "   Dll import "
-    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 #End Region
 
 End Class
