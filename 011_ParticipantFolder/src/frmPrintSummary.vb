@@ -57,7 +57,6 @@ Partial Public Class frmPrintSummary
 
             dgParticipantSummary.TableStyles.Add(dtStyle)
             dgParticipantSummary.AllowSorting = True
-            dtStyle.Dispose()
         Catch ex As Exception
             Throw ex
         Finally
@@ -120,22 +119,22 @@ Partial Public Class frmPrintSummary
         Dim repParam As New WIC.Reporting.ReportParameter
         Dim authManager As New WIC.Shared.Security.AuthenticationManager
         Dim objCursor() As WIC.Reporting.ReportParameter
-        ' The cells are read by column index, in the order set in BindSummaryDisplay.
-        Dim mStartDate As Date = dgParticipantSummary.Item(dgParticipantSummary.CurrentCell.RowNumber, 2)
-
-        Dim mEndDate As Date
-        ' A blank end date compares equal to Nothing (Date.MinValue), so mEndDate keeps that value
-        ' and parToDate is sent empty.
-        If CDate(dgParticipantSummary.Item(dgParticipantSummary.CurrentCell.RowNumber, 1)) <> Nothing Then
-            mEndDate = CType(dgParticipantSummary.Item(dgParticipantSummary.CurrentCell.RowNumber, 1), Date)
-        Else
-            mEndDate = Nothing
-        End If
-
-        Dim CertDate As Date = dgParticipantSummary.Item(dgParticipantSummary.CurrentCell.RowNumber, 0)
         Dim mSummary As WIC.Participant.ParticipantSummaryInfo
         Try
             Verify()
+            ' The cells are read by column index, in the order set in BindSummaryDisplay.
+            Dim mStartDate As Date = dgParticipantSummary.Item(dgParticipantSummary.CurrentCell.RowNumber, 2)
+
+            Dim mEndDate As Date
+            ' A blank end date compares equal to Nothing (Date.MinValue), so mEndDate keeps that value
+            ' and parToDate is sent empty.
+            If CDate(dgParticipantSummary.Item(dgParticipantSummary.CurrentCell.RowNumber, 1)) <> Nothing Then
+                mEndDate = CType(dgParticipantSummary.Item(dgParticipantSummary.CurrentCell.RowNumber, 1), Date)
+            Else
+                mEndDate = Nothing
+            End If
+
+            Dim CertDate As Date = dgParticipantSummary.Item(dgParticipantSummary.CurrentCell.RowNumber, 0)
             mSummary = WIC.ServiceAgents.Instance.ParticipantServicesAgent().GetParticipantSummaryInfo(mStartDate, mEndDate, mStateWicId, CertDate)
 
             ' Five slots are filled at indexes 0 to 4 below, so adding a parameter means raising
@@ -228,10 +227,13 @@ Partial Public Class frmPrintSummary
                     SummDisplay = New CertificationSummaryListItem
                     SummDisplay = CType(SummaryCurrent.Copy(), CertificationSummaryListItem)
                     CertSummariesNew.Add(SummDisplay)
-                ElseIf SummaryCurrent.CertEffectiveDate < SummDisplay.CertEffectiveDate Then
-                    SummDisplay.CertEffectiveDate = SummaryCurrent.CertEffectiveDate
-                ElseIf SummaryCurrent.EndDate > SummDisplay.EndDate Then
-                    SummDisplay.EndDate = SummaryCurrent.EndDate
+                Else
+                    If SummaryCurrent.CertEffectiveDate < SummDisplay.CertEffectiveDate Then
+                        SummDisplay.CertEffectiveDate = SummaryCurrent.CertEffectiveDate
+                    End If
+                    If SummaryCurrent.EndDate > SummDisplay.EndDate Then
+                        SummDisplay.EndDate = SummaryCurrent.EndDate
+                    End If
                 End If
             Next
 
