@@ -57,18 +57,23 @@ Public Class frmScannedDocumentInformation
             frmFolder.LoadHouseholdMembers(mHouseholdMemberItems)
             Cursor = Cursors.Default
             If frmFolder.ShowDialog() = DialogResult.OK Then
-                ' Selections add to earlier ones. Checking the same member on two Select... clicks
-                ' adds that member twice, and the image is then saved twice for them.
+                ' Selections add to earlier ones. A member already selected on an earlier
+                ' Select... click is not added again.
                 For Each item As ListViewItem In frmFolder.lstvwHouseholdMembers.Items
                     If item.Checked Then
                         ' The row index is used as a position in mHouseholdMemberItems, so the
                         ' list rows must be in the same order as that collection.
-                        mHouseholdImageAssignItems.Add(mHouseholdMemberItems.Item(item.Index))
+                        Dim member As WIC.Participant.HouseHoldMemberItem = mHouseholdMemberItems.Item(item.Index)
+                        Dim alreadyAdded As Boolean = False
+                        For Each assigned As WIC.Participant.HouseHoldMemberItem In mHouseholdImageAssignItems
+                            If assigned.StateWicId = member.StateWicId Then alreadyAdded = True
+                        Next
+                        If Not alreadyAdded Then mHouseholdImageAssignItems.Add(member)
                     End If
                 Next
             End If
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             frmFolder.Dispose()
             frmFolder = Nothing
@@ -127,6 +132,7 @@ Public Class frmScannedDocumentInformation
             ' Must run after SaveMemberImage. It reuses the same MemberImage and overwrites
             ' StateWicId, so the main participant's record has to be saved first.
             Call SaveAdditionalImageMembers()
+            IO.File.Delete(mFileName)
 
             DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
@@ -201,9 +207,7 @@ Public Class frmScannedDocumentInformation
             ' characters.
             MemberImage.Contents = HttpUtility.HtmlEncode(Convert.ToBase64String(byteArAttachment))
             fsFile.Close()
-            ' After this line the encoded Contents in MemberImage is the only copy of the scan,
-            ' and no save has run yet.
-            IO.File.Delete(mFileName)
+            ' The scanned file is kept on disk until the saves have run.
 
         Catch ex As Exception
             Throw ex
