@@ -54,7 +54,6 @@ Public Class frmScannedDocuments
 
             Me.dgScannedDocuments.AllowNavigation = False
             Me.dgScannedDocuments.AllowSorting = True
-            tsWaitingList.Dispose()
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
