@@ -22,6 +22,7 @@ Public Class frmScanningReassignment
         Dim AgencyId As String = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
         Dim mParticipantListItems As New WIC.Participant.ParticipantListItems
         Try
+            If txtStateWicId.Text.Trim <> "" Then txtStateWicId.Text = txtStateWicId.Text.PadLeft(StateWicIdTotalwidth, StateWicIdPaddingChar)
             mParticipantListItems = WIC.ServiceAgents.Instance.ParticipantServicesAgent.SearchClinic(AgencyId, ClinicId, txtStateWicId.Text, "", "", "", "", "", "", "", "", "", "")
             If mParticipantListItems.Count = 0 Then
                 MsgBox("The State WIC ID entered is not being served by the current clinic.", MsgBoxStyle.Exclamation, "Reassign Document(s)")
