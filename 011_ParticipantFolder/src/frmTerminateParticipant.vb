@@ -152,7 +152,7 @@ Public Class frmTerminateParticipant
             Agencies = Nothing
             Clinics = Nothing
 
-            .CertificationId = Participant.Certification.CertificationId
+            If Not Participant.Certification Is Nothing Then .CertificationId = Participant.Certification.CertificationId
             .Gender = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.GenderCode, Me.Participant.Member.GenderCode, False)
             .HouseholdId = Participant.Member.HouseholdId
             .LastName = Participant.Member.LastName
@@ -270,9 +270,11 @@ Public Class frmTerminateParticipant
             Participant.Member.HasValidCertification = False
             ' Saves the reason's ExternalID (ValueMember), while the notice shows its Description
             ' text.
-            Participant.Certification.TerminationReasonCode = CStr(cboTerminationReason.SelectedValue)
-            Participant.Certification.CreateTerminationNotice = chkCreateTerminationNotice.Checked
-            Participant.Certification.TerminationDate = CDate(uccTerminationDate.Value)
+            If Not Participant.Certification Is Nothing Then
+                Participant.Certification.TerminationReasonCode = CStr(cboTerminationReason.SelectedValue)
+                Participant.Certification.CreateTerminationNotice = chkCreateTerminationNotice.Checked
+                Participant.Certification.TerminationDate = CDate(uccTerminationDate.Value)
+            End If
             Participant.CompactData()
             WIC.Common.Logger.Write("Add Risk Factors - frmTerminateParticipant.click - SaveParticipant")
             ' The saved participant returned by the service replaces the local one, so PrintNotice
