@@ -61,9 +61,10 @@ Public Class frmVOCDocument
             ' Cleared first so highlights from an earlier failed attempt do not remain.
             Me.ClearHalo()
 
-            ' The date range check applies whenever a date is present, even if the box is
-            ' unchecked; both ends are inclusive (today through the certification end date).
-            If Me.uccTerminationDate.Value IsNot DBNull.Value Then
+            ' The date range check applies only to a date the user can edit while the box is
+            ' checked; both ends are inclusive (today through the certification end date).
+            If Me.chkTerminate.Checked AndAlso Me.uccTerminationDate.Enabled AndAlso _
+               Me.uccTerminationDate.Value IsNot DBNull.Value Then
                 'the termination date has been recorded. It must not be before today
                 'and must not be after the certification end date
                 If Me.uccTerminationDate.Value < Date.Today Or _
