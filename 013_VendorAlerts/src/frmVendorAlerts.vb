@@ -110,6 +110,7 @@ Friend Class frmVendorAlerts
             frmEditor.Text = "Add Alert"
             frmEditor.CorporateParentID = Me.mCorporateParentID
             frmEditor.ShowDialog()
+            frmEditor.Dispose()
 
             ' The list is reloaded after the editor closes, whatever the dialog result.
             Me.RefreshList()
@@ -156,6 +157,7 @@ Friend Class frmVendorAlerts
                 ' editing does not save the single-line version.
                 frmEditor.Description = mAlertOriginalvalues(data.Item(0))
                 frmEditor.ShowDialog()
+                frmEditor.Dispose()
 
                 Me.RefreshList()
             Else
