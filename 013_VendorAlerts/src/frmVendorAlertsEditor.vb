@@ -119,8 +119,8 @@ Public Class frmVendorAlertsEditor
 
         With mAlert
             ' A stored date outside this range is shown as today.
-            Dim lowDate As Date = CDate("1/1/1753 00:00:00")
-            Dim temp_date As Date = CDate("12/31/9998 23:59:59")
+            Dim lowDate As Date = New Date(1753, 1, 1, 0, 0, 0)
+            Dim temp_date As Date = New Date(9998, 12, 31, 23, 59, 59)
             ' ActiveDate is held as a string and written back with CStr.
             If Not .ActiveDate Is Nothing Then
                 If CDate(.ActiveDate) >= lowDate AndAlso CDate(.ActiveDate) <= CDate(temp_date) Then
