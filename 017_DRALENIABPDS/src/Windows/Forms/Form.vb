@@ -777,9 +777,12 @@ Public Class Form
     Private Sub CloseProcessWindowsByName(ByVal ProcessName As String)
         Dim processes As Process() = WIC.Common.Utilities.GetProcessesByName(ProcessName)
         For Each proc As Process In processes
-            If proc.Handle <> Me.Handle Then
-                proc.CloseMainWindow()
-            End If
+            Try
+                If proc.Id <> Process.GetCurrentProcess().Id Then
+                    proc.CloseMainWindow()
+                End If
+            Catch ex As Exception
+            End Try
         Next
     End Sub
 
@@ -834,6 +837,7 @@ Public Class Form
     ''' per form instance and limits rewrites to at most one per minute.
     ''' </summary>
     Private Sub UpdateFile()
+        Try
 
         Dim Timer As System.DateTime
         Timer = Now
@@ -879,6 +883,8 @@ Public Class Form
             End If
         End If
 
+        Catch ex As Exception
+        End Try
     End Sub
 #End Region
     Private Sub Form_ControlAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Me.ControlAdded
