@@ -95,11 +95,11 @@ Namespace Windows.Forms
         Private Sub PaintHalo(ByVal Ctrl As Control)
             ' Any exception skips the rest of this control's strips, but OnPaint still goes on to
             ' the next control.
+            Dim HaloBrush As Drawing2D.LinearGradientBrush = Nothing
+            Dim CurrentGraphic As Graphics = Nothing
             Try
             Dim TopBottomRectangle As Rectangle
             Dim LeftRightRectangle As Rectangle
-            Dim HaloBrush As Drawing2D.LinearGradientBrush
-            Dim CurrentGraphic As Graphics
             Dim HaloBorderThickness As Integer
             Dim ControlRectangle As Rectangle
             ' Screen position of the control minus this form's position. For example, a control at
@@ -195,6 +195,9 @@ Namespace Windows.Forms
             CurrentGraphic.Dispose()
             Catch ex As Exception
 
+            Finally
+                If HaloBrush IsNot Nothing Then HaloBrush.Dispose()
+                If CurrentGraphic IsNot Nothing Then CurrentGraphic.Dispose()
             End Try
             '-------------------------------------------------
         End Sub
