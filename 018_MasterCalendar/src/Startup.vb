@@ -14,7 +14,7 @@ Public Class Startup
             WIC.Common.modDBHelper.SetSpriritRunMode()
             Dim Process() As System.Diagnostics.Process = WIC.Common.Utilities.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName)
             Dim Search As System.Diagnostics.Process = Nothing
-            Dim Hwnd As Long = Nothing
+            Dim Hwnd As IntPtr = IntPtr.Zero
             Dim RetVal As Long
             ' GetProcessesByName includes this process, so an upper bound above zero means at
             ' least one other copy is already running.
@@ -23,7 +23,7 @@ Public Class Startup
                     ' This copy has not created a form yet, so its title is blank and only another
                     ' copy's window can match.
                     If Search.MainWindowTitle.Trim.Length > 0 Then
-                        Hwnd = Search.MainWindowHandle.ToInt32
+                        Hwnd = Search.MainWindowHandle
                         Exit For
                     End If
                 Next
@@ -51,8 +51,8 @@ Public Class Startup
 
     End Sub
 
-    '  Declare Return value as type Long
-    Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    '  Declare Return value as type Integer
+    Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
 End Class
