@@ -547,7 +547,7 @@ Public Class frmAdjustResourceSchedules
         PopulateScheduleResourcesGrid()
       End If
     Catch Ex As Exception
-      Throw Ex
+      HandleException(Ex, Me.Text)
 
     Finally
       XlatBO = Nothing
