@@ -426,7 +426,7 @@ Partial Public Class frmBuildMasterCalendar
         Catch exc As Exception
             Throw exc
         Finally
-            toggleDayAsHolidayDialogBox = Nothing
+            toggleDayAsHolidayDialogBox.Dispose()
         End Try
     End Sub
 
@@ -467,7 +467,7 @@ Partial Public Class frmBuildMasterCalendar
         Catch exc As Exception
             Throw exc
         Finally
-            frmAdjustResourceSchedules = Nothing
+            frmAdjustResourceSchedules.Dispose()
         End Try
     End Sub
 
@@ -484,6 +484,8 @@ Partial Public Class frmBuildMasterCalendar
 
         Catch exc As Exception
             HandleException(exc, Text)
+        Finally
+            frmAdjustClassSchedules.Dispose()
         End Try
     End Sub
 
@@ -536,7 +538,7 @@ Partial Public Class frmBuildMasterCalendar
         Catch exc As Exception
             Throw exc
         Finally
-            frmReplicateDay = Nothing
+            frmReplicateDay.Dispose()
         End Try
     End Sub
 
@@ -582,7 +584,7 @@ Partial Public Class frmBuildMasterCalendar
         Catch exc As Exception
             Throw exc
         Finally
-            frmDefineBusinessDays = Nothing
+            frmDefineBusinessDays.Dispose()
         End Try
     End Sub
 
@@ -600,7 +602,7 @@ Partial Public Class frmBuildMasterCalendar
         Catch exc As Exception
             Throw exc
         Finally
-            frmDefineBusinessHours = Nothing
+            frmDefineBusinessHours.Dispose()
         End Try
     End Sub
 
@@ -690,7 +692,7 @@ Partial Public Class frmBuildMasterCalendar
             Throw exc
         Finally
             mTranslator = Nothing
-            frmClearResourceSchedules = Nothing
+            frmClearResourceSchedules.Dispose()
         End Try
     End Sub
 
@@ -897,6 +899,7 @@ Partial Public Class frmBuildMasterCalendar
 
         ' Dispatch is by caption, so each Case string must match the text given in
         ' LoadContextMenu exactly. Changing a caption there silently disables the action.
+        Try
         Select Case DirectCast(sender, MenuItem).Text
             Case "Toggle Day as Holiday"
                 ToggleHoliday()
@@ -914,6 +917,11 @@ Partial Public Class frmBuildMasterCalendar
             Case "Replicate Day to New Days"
                 ReplicateDay()
         End Select
+        Catch exc As Exception
+            HandleException(exc, Text)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub umvCalendar_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles umvCalendar.DoubleClick
@@ -936,6 +944,7 @@ Partial Public Class frmBuildMasterCalendar
                     frmAdjustResourceSchedules.AvailabilityDate = uciCalendarInfo.ActiveDay.Date
                     frmAdjustResourceSchedules.AgencyId = mCurrentAgencyId
                     frmAdjustResourceSchedules.ShowDialog()
+                    Initialize()
                 Else
                     MsgBox(mResourceManager.GetString(MessageIdentifiersEnum.bizRuleEdnClassesDefinedOnBusinessDaysOnly))
                 End If
@@ -1013,7 +1022,7 @@ Partial Public Class frmBuildMasterCalendar
         Catch exc As Exception
             HandleException(exc, Text)
         Finally
-            frmViewAppointmentTypes = Nothing
+            frmViewAppointmentTypes.Dispose()
             Me.Cursor = Cursors.Default
         End Try
     End Sub
@@ -1031,7 +1040,7 @@ Partial Public Class frmBuildMasterCalendar
             HandleException(exc, Text)
         Finally
             Me.Cursor = Cursors.Default
-            frmDefineAppointmentResources = Nothing
+            frmDefineAppointmentResources.Dispose()
         End Try
     End Sub
 
@@ -1060,7 +1069,7 @@ Partial Public Class frmBuildMasterCalendar
         Catch exc As Exception
             HandleException(exc, Text)
         Finally
-            frmPrintClinicClassCalendar = Nothing
+            frmPrintClinicClassCalendar.Dispose()
             Me.Cursor = Cursors.Default
         End Try
     End Sub
@@ -1112,6 +1121,7 @@ Partial Public Class frmBuildMasterCalendar
         Catch exc As Exception
             HandleException(exc, Text)
         Finally
+            printMasterCalendar.Dispose()
             Me.Cursor = Cursors.Default
         End Try
     End Sub
