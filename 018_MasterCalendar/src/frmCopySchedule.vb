@@ -284,7 +284,11 @@ Partial Public Class frmCopySchedule
 
     Private Sub frmCopySchedule_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview is set, so the form sees Enter before the focused control does.
-        If Asc(e.KeyChar) = EnterKey Then btnOk_Click(sender, e)
+        If Asc(e.KeyChar) = EnterKey AndAlso Not Me.cboClinic.DroppedDown _
+            AndAlso Not TypeOf Me.ActiveControl Is Button Then
+            e.Handled = True
+            btnOk_Click(sender, e)
+        End If
         'allow FromDate and ToDate to without specifying end date
     End Sub
 
