@@ -80,10 +80,11 @@ Public Class frmDefineAppointmentResources
             xmlStr = WIC.ServiceAgents.ServiceInstance.CalendarServices.GetAppointmentResources(mAgencyId)
             iTranslator.fromXML(xmlStr, mAppointmentResources)
 
-            ' With no resources, Edit and Delete are disabled and the dataset is not rebuilt.
+            ' With no resources, Edit and Delete are disabled and the bound table is emptied.
             If mAppointmentResources.Count = 0 Then
                 btnEdit.Enabled = False
                 btnDelete.Enabled = False
+                If mResourcesDataset.Tables.Count > 0 Then mResourcesDataset.Tables(0).Rows.Clear()
                 Exit Sub
             Else
                 mResourcesDataset.Tables.Clear()
@@ -314,6 +315,8 @@ Public Class frmDefineAppointmentResources
                 mAppointmentResources.Remove(mAppointmentResource)
                 ' The grid is rebuilt from the service rather than from the local collection.
                 DisplayAppointmentResources()
+                mDeletionInProgress = False
+                dgDefineResources_SelectionChanged()
 
 
             End If
@@ -391,9 +394,12 @@ Public Class frmDefineAppointmentResources
             If mDialogResult = DialogResult.Cancel Then
                 e.Cancel = True
                 mClosed = False
+                mBrokenRules = New Rules
             End If
         Catch eX As Exception
             HandleException(eX, Me.Text)
+            e.Cancel = True
+            mBrokenRules = New Rules
         End Try
     End Sub
 
@@ -536,7 +542,6 @@ Public Class frmDefineAppointmentResources
             mResourceManager = Nothing
             Me.Cursor = Cursors.Default
         End Try
-        AddHandler dgDefineResources.SelectionChanged, AddressOf dgDefineResources_SelectionChanged
     End Sub
 
     Private Sub frmDefineAppointmentResources_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
@@ -583,9 +588,8 @@ Public Class frmDefineAppointmentResources
             Dim iRow As New DataGridViewRow
             Dim i As Integer
 
-            ' This counts the visible rows above the clicked row. Down is compared with the fully
-            ' displayed row count, not the total. For example, with 10 rows of which 8 are fully
-            ' shown, clicking the 8th row (7 rows above it) disables Down.
+            ' This counts the visible rows above the clicked row. Down is compared with the number
+            ' of visible rows, so it is enabled whenever a row lies below.
             displayedRowCount = Me.dgDefineResources.DisplayedRowCount(True)
 
             For i = 0 To dgDefineResources.RowCount - 1
@@ -600,7 +604,7 @@ Public Class frmDefineAppointmentResources
             Next
 
             umeMoveUp.Enabled = (rowCount > 0)
-            umeMoveDown.Enabled = (rowCount < displayedRowCount - 1)
+            umeMoveDown.Enabled = (rowCount < dgDefineResources.Rows.GetRowCount(DataGridViewElementStates.Visible) - 1)
         Catch eX As Exception
             HandleException(eX, Me.Text)
         Finally
@@ -624,7 +628,7 @@ Public Class frmDefineAppointmentResources
                 i = e.RowIndex
                 btnEdit_Click(sender, e)
             Else
-                MsgBox(ResourceManager.GetString(5109, New String() {"edit", "Food Item"}), MsgBoxStyle.Exclamation, Me.Text)
+                MsgBox(ResourceManager.GetString(5109, New String() {"edit", ResourceDisplayName}), MsgBoxStyle.Exclamation, Me.Text)
             End If
 
         Catch eX As Exception
@@ -666,7 +670,7 @@ Public Class frmDefineAppointmentResources
         Next
 
         umeMoveUp.Enabled = (rowCount > 0)
-        umeMoveDown.Enabled = (rowCount < displayedRowCount - 1)
+        umeMoveDown.Enabled = (rowCount < dgDefineResources.Rows.GetRowCount(DataGridViewElementStates.Visible) - 1)
     End Sub
 
     Private Sub radAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radAll.CheckedChanged
@@ -758,7 +762,7 @@ Public Class frmDefineAppointmentResources
                 Case DialogResult.No
                     mHasChanges = False
                     mChangedSortOrder.Clear()
-                    LoadGridBasedOnFilters()
+                    DisplayAppointmentResources()
                     mEventCancelled = False
                 Case Else
 
@@ -805,7 +809,6 @@ Public Class frmDefineAppointmentResources
         AddHandler radAll.CheckedChanged, AddressOf radAll_CheckedChanged
         AddHandler radActive.CheckedChanged, AddressOf radactive_CheckedChanged
         AddHandler radInactive.CheckedChanged, AddressOf radInactive_CheckedChanged
-        AddHandler dgDefineResources.SelectionChanged, AddressOf dgDefineResources_SelectionChanged
         AddHandler dgDefineResources.RowEnter, AddressOf dgDefineResources_RowEnter
 
         Return result
@@ -878,8 +881,7 @@ Public Class frmDefineAppointmentResources
             dgDefineResources.Refresh()
             mHasChanges = True
 
-            ' After a move, Down is checked against the total row count, not the displayed row
-            ' count used by CellClick and RowEnter.
+            ' After a move, Down is checked against the total row count.
             umeMoveUp.Enabled = (newRow > 0)
             umeMoveDown.Enabled = (newRow < dgDefineResources.RowCount - 1)
 
@@ -979,8 +981,12 @@ Public Class frmDefineAppointmentResources
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' The flags are cleared even when nothing was pending.
         If mHasChanges Then
-            SaveSortOrder()
-
+            Try
+                SaveSortOrder()
+            Catch eX As Exception
+                HandleException(eX, Me.Text)
+                Exit Sub
+            End Try
         End If
         mHasChanges = False
         mChangedSortOrder.Clear()
