@@ -335,11 +335,9 @@ Partial Public Class frmEditAppointmentType
                     If lDefaultDurations.Count > 0 Then
                         'if we have one, then we are updating the durations
                         For Each lDataRow In mDataTable.Rows
-                            ' Rows are matched to sites by the first three characters of the
-                            ' clinic text, which is built as "ServiceSiteId - Name". This relies
-                            ' on each site id fitting in three characters; "12 - North" trims to
-                            ' "12".
-                            If (lDataRow(ClinicColumnName).substring(0, 3).trim = lServiceSites(lCount).ServiceSiteId.Trim) Then
+                            ' Rows are matched to sites by the start of the clinic text, which is
+                            ' built as "ServiceSiteId - Name"; "12 - North" matches site "12".
+                            If lDataRow(ClinicColumnName).ToString().StartsWith(lServiceSites(lCount).ServiceSiteId & " - ", StringComparison.Ordinal) Then
                                 If (lDataRow(DefaultDurationColumnName) Is DBNull.Value) Then
                                     'default the duration to 20 in case they completely remove the duration in the grid
                                     lDefaultDurations(0).Duration = DefaultDurationVal
@@ -357,7 +355,7 @@ Partial Public Class frmEditAppointmentType
                         lDefaultDuration.ClinicId = lServiceSites(lCount).ServiceSiteId
 
                         For Each lDataRow2 In mDataTable.Rows
-                            If (lDataRow2(ClinicColumnName).substring(0, 3).trim = lServiceSites(lCount).ServiceSiteId.Trim) Then
+                            If lDataRow2(ClinicColumnName).ToString().StartsWith(lServiceSites(lCount).ServiceSiteId & " - ", StringComparison.Ordinal) Then
                                 If (lDataRow2(DefaultDurationColumnName) Is DBNull.Value) Then
                                     'default the duration to 20 in case they completely remove the duration in the grid
                                     lDefaultDuration.Duration = DefaultDurationVal
