@@ -260,9 +260,9 @@ Public Class frmPrintClinicClassCalendar
             ' Verify has already required at least one selected clinic, so this split has at least
             ' one ID.
             lstSite = GetSelectedClinics.Split(",")
-            ' ExternalID of the month item is the month number, so month 3 gives the text "3/01/"
-            ' followed by the year, which becomes the first day of that month.
-            startDate = cboMonth.SelectedValue & "/" & "01/" & nudYear.Text
+            ' ExternalID of the month item is the month number, so month 3 with the year gives the
+            ' first day of that month.
+            startDate = New Date(CInt(nudYear.Text), CInt(cboMonth.SelectedValue), 1)
 
 
             ' The end date is the start date moved forward by the month count, so a start of 3/01
