@@ -83,8 +83,8 @@ Public Class frmPrintMasterCalendar
             objLastName.Append(objProfile.FirstName)
 
             ' SelectedValue is the ExternalID of the chosen month item and is read as the month
-            ' part of an m/01/yyyy date string.
-            Dim month As DateTime = cboMonth.SelectedValue.ToString & "/01/" & nudYear.Value.ToString
+            ' number of the first day of the start month.
+            Dim month As DateTime = New DateTime(Convert.ToInt32(nudYear.Value), Convert.ToInt32(cboMonth.SelectedValue), 1)
             ' Last day of the final month: 03/01/2024 with 2 months gives 05/01/2024 minus one
             ' day, 04/30/2024.
             lastDay = month.AddMonths(umeNumberOfMonths.Value).AddDays(-1)
@@ -97,9 +97,9 @@ Public Class frmPrintMasterCalendar
             If month = lastDay Then
                 numberOfDays = DateTime.DaysInMonth(month.Year, month.Month)
             Else
-                ' Day span plus the length of the first month, e.g. 03/01 to 04/30 gives 60 + 31 =
-                ' 91 passes of the loop.
-                numberOfDays = DateDiff(DateInterval.Day, month, lastDay) + DateTime.DaysInMonth(month.Year, month.Month)
+                ' Day span plus one, e.g. 03/01 to 04/30 gives 60 + 1 =
+                ' 61 passes of the loop.
+                numberOfDays = DateDiff(DateInterval.Day, month, lastDay) + 1
             End If
 
             existingDateFound = False
@@ -166,9 +166,9 @@ Public Class frmPrintMasterCalendar
 
             objListItem = Nothing
         Catch ex As Exception
-            ' Errors are shown here and not rethrown, so btnOk_Click still sets DialogResult to
-            ' Yes.
-            HandleException(ex, Me.Text)
+            ' Errors are rethrown to btnOk_Click, which shows them and does not set DialogResult
+            ' to Yes.
+            Throw
         Finally
             objReportParameter = Nothing
             authenticate = Nothing
