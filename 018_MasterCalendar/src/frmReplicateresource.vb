@@ -310,7 +310,7 @@ Public Class frmReplicateresource
 		Try
 			Initialize()
 		Catch ex As Exception
-			'do nothing
+			HandleException(ex, Me.Text)
 		Finally
 			Me.Cursor = Cursors.Default
 		End Try
