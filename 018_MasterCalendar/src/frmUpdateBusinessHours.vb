@@ -129,6 +129,19 @@ Public Class frmUpdateBusinessHours
     End Sub
 
     '**********************************************************************************
+    '* Determine if a scheduled time lies inside the new hours or the stored hours.
+    '**********************************************************************************
+    Private Function IsWithinCheckedHours(ByVal pTime As Date) As Boolean
+        If pTime >= CDate(umeStartTime.Text) And pTime <= CDate(umeEndTime.Text) Then
+            Return True
+        End If
+        If mBusinessHour.StartTime.Length > 0 And mBusinessHour.EndTime.Length > 0 Then
+            Return pTime >= CDate(mBusinessHour.StartTime) And pTime <= CDate(mBusinessHour.EndTime)
+        End If
+        Return False
+    End Function
+
+    '**********************************************************************************
     '* Determine if any resources are scheduled within the time being changed.
     '**********************************************************************************
     Private Function ResourcesSchedulesExist() As Boolean
@@ -146,10 +159,9 @@ Public Class frmUpdateBusinessHours
             mTranslator.fromXML(mXMLRequest, mResourceSchedules)
 
             For Each mResourceSchedule As WIC.Calendar.ResourceSchedule In mResourceSchedules
-                ' Only schedules whose start lies inside the new hours, both ends included, are
-                ' examined. A schedule starting before the new start or after the new end is never
-                ' flagged here.
-                If CDate(Utilities.ConvertStringToTime(mResourceSchedule.StartTime)) >= CDate(umeStartTime.Text) And CDate(Utilities.ConvertStringToTime(mResourceSchedule.StartTime)) <= CDate(umeEndTime.Text) Then
+                ' Only schedules whose start lies inside the new hours or the stored hours, both
+                ' ends included, are examined.
+                If IsWithinCheckedHours(CDate(Utilities.ConvertStringToTime(mResourceSchedule.StartTime))) Then
                     If Len(umeStartTime.Text) = 0 Then
                         mResult = True
                         Return mResult
@@ -186,9 +198,9 @@ Public Class frmUpdateBusinessHours
             mTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.CalendarServices.GetClassSchedules(mBusinessHour.AgencyId, mBusinessHour.ClinicId, 0, mBusinessHour.BusinessDate), mClassScheduleListItems)
 
             For Each mClassScheduleListItem As WIC.Calendar.ClassScheduleListItem In mClassScheduleListItems
-                ' Same rule as for resources: only classes starting inside the new hours, both
-                ' ends included, are examined.
-                If CDate(Utilities.ConvertStringToTime(mClassScheduleListItem.ClassTime)) >= CDate(umeStartTime.Text) And CDate(Utilities.ConvertStringToTime(mClassScheduleListItem.ClassTime)) <= CDate(umeEndTime.Text) Then
+                ' Same rule as for resources: only classes starting inside the new hours or the
+                ' stored hours, both ends included, are examined.
+                If IsWithinCheckedHours(CDate(Utilities.ConvertStringToTime(mClassScheduleListItem.ClassTime))) Then
                     If Len(umeStartTime.Text) = 0 Then
                         mResult = True
                         Return mResult
