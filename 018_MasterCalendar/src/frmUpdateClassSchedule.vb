@@ -241,10 +241,10 @@ ClassScheduleCheck:
                 _ResourceSchedules = Nothing
                 _Filters = Nothing
             End If
-            ' LoadClassSchedule has not run yet, so this compares the stored seat counts, not the
+            ' LoadClassSchedule has not run yet, so this compares the filled seats with the
             ' value just typed. It runs even when a critical error was found.
-            If Me.mClassSchedule.SeatFilled > Me.mClassSchedule.SeatAvailable Then
-                Me.mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, _ResourceManager.GetString(10239), "", "ClassTime")
+            If Not umeSeats.Value Is System.DBNull.Value AndAlso Me.mClassSchedule.SeatFilled > CInt(umeSeats.Value) Then
+                Me.mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, _ResourceManager.GetString(10239), "", "Seats")
             End If
         Catch ex As Exception
             ' Any failure during the checks is reported alongside the broken rules instead of
