@@ -121,8 +121,11 @@ Public Class frmViewAppointmentTypes
 
                 'If the first appointment type grid row is not a system defined
                 'appointment type, activate the Delete button accordingly.
+                mAppointmentType = mAppointmentTypes(0)
                 If mAppointmentTypes(0).IsNoDelete = False Then
                     btnDelete.Enabled = True
+                Else
+                    btnDelete.Enabled = False
                 End If
                 btnEdit.Enabled = True
             End If
@@ -318,15 +321,17 @@ Public Class frmViewAppointmentTypes
                 ' when the dialog returns OK.
                 .AppointmentTypes = mAppointmentTypes
 
-                If .ShowDialog() = DialogResult.OK Then
-                    ' Release the current Appointment Types grid
-                    dgAppointmentTypes.DataSource = Nothing
+                Try
+                    If .ShowDialog() = DialogResult.OK Then
+                        ' Release the current Appointment Types grid
+                        dgAppointmentTypes.DataSource = Nothing
 
-                    ' Repopulate the grid with Appointment Types.
-                    DisplayAppointmentTypes()
-                End If
-
-                .Dispose()
+                        ' Repopulate the grid with Appointment Types.
+                        DisplayAppointmentTypes()
+                    End If
+                Finally
+                    .Dispose()
+                End Try
             End With
         Catch ex As Exception
             HandleException(ex, Me.Text)
