@@ -17,9 +17,9 @@ Public Class Startup
 
     Private Const MessageBoxCaption As String = "WIC Outreach Woman List"
 
-    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Long
 
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Long
 
     <STAThread()> _
     Public Shared Sub Main(ByVal args() As String)
@@ -140,14 +140,14 @@ Public Class Startup
         ' this name, and one of them is this process.
         If UBound(processes) > 0 Then
             Dim instance As Boolean = False
-            Dim procWindowHandle As Long
+            Dim procWindowHandle As IntPtr = IntPtr.Zero
             Dim appProc As Process = Nothing
 
             For Each appProc In processes
                 ' This keeps the first matching process that has a visible window title, so its
                 ' window can be restored and brought forward.
                 If appProc.MainWindowTitle.Trim.Length > 0 Then
-                    procWindowHandle = appProc.MainWindowHandle.ToInt32
+                    procWindowHandle = appProc.MainWindowHandle
                     Exit For
                 End If
             Next
@@ -242,7 +242,7 @@ Public Class Startup
         ' exit after the form closes.
         mLogEntryId = WIC.ServiceAgents.Instance.SecurityServicesAgent.LogSystemEntry(log)
 
-        Return logId
+        Return mLogEntryId
 
     End Function
 
