@@ -285,6 +285,13 @@ Partial Public Class frmNonWicWoman
                     ' The service result replaces the whole object, so the Woman, the infants
                     ' and the ids read later all come from what was returned.
                     mNonWicWomanInfantInfo = WIC.ServiceAgents.Instance.NonWicServicesAgent.SaveNonWicWomanInfantInfo(mNonWicWomanInfantInfo)
+                    lblNonWicIdValue.Text = CStr(mNonWicWomanInfantInfo.Woman.NonWicWomanId)
+                    If (mNonWicWomanInfantInfo.Woman.NonWicWomanId <> 0) Then
+                        lblNonWicWomanIdValue.Text = CStr(mNonWicWomanInfantInfo.Woman.NonWicWomanId)
+                    Else
+                        lblNonWicWomanIdValue.Text = String.Empty
+                    End If
+                    btnManageNotes.Enabled = Not (mNonWicWomanInfantInfo.Woman.NonWicWomanId = 0)
                 End If
 
                 ' With a middle initial, the name label reads "JANE Q. DOE"; without one it
