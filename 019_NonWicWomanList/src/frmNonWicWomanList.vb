@@ -455,9 +455,9 @@ Public Class frmNonWicWomanList
 
             End If
 
-            Dim lastName As String = mSelectedListViewItem.SubItems(2).Text
-            Dim firstName As String = mSelectedListViewItem.SubItems(3).Text
-            Dim nonWicId As String = mSelectedListViewItem.SubItems(1).Text
+            Dim lastName As String = mSelectedListViewItem.SubItems(1).Text
+            Dim firstName As String = mSelectedListViewItem.SubItems(2).Text
+            Dim nonWicId As String = mSelectedListViewItem.SubItems(0).Text
 
             ' Button2 makes No the default, so pressing Enter does not delete. The {Name}
             ' placeholder in the resource text is replaced with the selected entry's name.
@@ -591,9 +591,9 @@ Public Class frmNonWicWomanList
 
                 Dim frmIssuance As New frmIssuance
 
-                Dim lastName As String = mSelectedListViewItem.SubItems(2).Text
-                Dim firstname As String = mSelectedListViewItem.SubItems(3).Text
-                Dim nonwicId As String = mSelectedListViewItem.SubItems(1).Text
+                Dim lastName As String = mSelectedListViewItem.SubItems(1).Text
+                Dim firstname As String = mSelectedListViewItem.SubItems(2).Text
+                Dim nonwicId As String = mSelectedListViewItem.SubItems(0).Text
                 Dim fullName As String = GetFullName(lastName, firstname, nonwicId)
 
                 frmIssuance.NonWicWomanId = mSelectedWomanId
@@ -634,9 +634,9 @@ Public Class frmNonWicWomanList
 
             If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.ReadOnly, FeatureTypeEnum.OtherBPIIssuanceHistory) Then
 
-                Dim lastName As String = mSelectedListViewItem.SubItems(2).Text
-                Dim firstname As String = mSelectedListViewItem.SubItems(3).Text
-                Dim nonwicId As String = mSelectedListViewItem.SubItems(1).Text
+                Dim lastName As String = mSelectedListViewItem.SubItems(1).Text
+                Dim firstname As String = mSelectedListViewItem.SubItems(2).Text
+                Dim nonwicId As String = mSelectedListViewItem.SubItems(0).Text
 
                 Dim fullName As String = GetFullName(lastName, firstname, nonwicId)
 
@@ -1086,15 +1086,15 @@ Public Class frmNonWicWomanList
 
                 nonWicWomanInfantInfo = frmNonWicWoman.NonWomanInfantInfo
 
-                ' The list is rebuilt from the edited info before Compact and the save, so Compact
-                ' does not affect what is shown.
-                mNonWicWomanInfantListItems.UpdateWomanAndInfants(nonWicWomanInfantInfo)
-
-                PopulateNonWicWomanList(mNonWicWomanInfantListItems)
-
+                ' Compact drops an unchanged woman and unchanged infants, so once the save
+                ' succeeds the list is rebuilt from the record as stored.
                 nonWicWomanInfantInfo.Compact()
 
                 ServiceAgents.Instance.NonWicServicesAgent.SaveNonWicWomanInfantInfo(nonWicWomanInfantInfo)
+
+                mNonWicWomanInfantListItems.UpdateWomanAndInfants(ServiceAgents.Instance.NonWicServicesAgent.GetNonWicWomanInfantInfo(nonWicWomanId))
+
+                PopulateNonWicWomanList(mNonWicWomanInfantListItems)
 
             End If
 
