@@ -50,7 +50,8 @@ Public Class Loader
                     End If
                 Next
             End If
-            Process.Start(mArgs.ToString, mChops.ToString)
+            Using startedProcess As Process = Process.Start(mArgs.ToString, mChops.ToString)
+            End Using
         Catch ex As Exception
             Throw ex
         Finally
