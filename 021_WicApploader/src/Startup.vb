@@ -75,14 +75,14 @@ Module Startup
 
             ' A first argument of "/b" followed by at least one more argument selects batch mode.
             ' Batch mode skips the splash, remoting, session manager, updates and version check.
-            If args(0).ToLower = "/b" And args.Length >= 2 Then
+            If args.Length >= 2 AndAlso args(0).ToLower = "/b" Then
                 batchProcess = True
             End If
             i = 0
             ' In batch mode the arguments shift left by one. For example, "/b Participant.exe x"
             ' gives localArgs "Participant.exe", "x".
             If batchProcess Then
-                ReDim localArgs(args.Length - 1)
+                ReDim localArgs(args.Length - 2)
                 For i = 1 To args.Length - 1
                     localArgs(i - 1) = args(i)
                 Next
@@ -271,6 +271,7 @@ Module Startup
                                         serverManifest.LoadXml(updateManifest)
                                     End If
                                 Catch ex As System.Net.WebException
+                                    Throw
                                 Catch ex As Exception
                                     Throw New Exception("Exception occured when getting update manifest.xml file from web server.", ex)
                                 End Try
@@ -300,15 +301,15 @@ Module Startup
                                                 ' "Participant.exe".
                                                 If assemblyNode.Item("Name").FirstChild.Value.ToLower = localArgs(0).ToLower Then
                                                     serverVersion = assemblyNode.Item("Version").FirstChild.Value
-                                                    ' Exit Try leaves the whole Try block as soon as the
-                                                    ' first matching ApplicationAssembly is found, so
-                                                    ' the version comparison below only runs when the
-                                                    ' loops finish without a match.
-                                                    Exit Try
+                                                    ' Exit For leaves the assembly loop as soon as the
+                                                    ' first matching ApplicationAssembly is found, and
+                                                    ' the application loop stops once a version is set.
+                                                    Exit For
                                                 End If
                                             End If
                                         Next
                                         assemblyNodes = Nothing
+                                        If serverVersion IsNot Nothing Then Exit For
                                     Next
 
                                     ' if the versions do not match abort the application startup.
