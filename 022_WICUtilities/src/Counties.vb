@@ -23,12 +23,16 @@ Public Class Counties
         For Each lCounty As County In Me
             lCounties.Append(lCounty.Name)
 
-            ' With a single county no comma is added; the check uses the total count, not the
-            ' position in the loop.
+            ' With a single county no comma is added; with more, the comma after the last name
+            ' is removed once the loop ends.
             If Me.Count > 1 Then
                 lCounties.Append(",")
             End If
         Next
+
+        If Me.Count > 1 Then
+            lCounties.Length -= 1
+        End If
 
         Return lCounties.ToString()
     End Function
