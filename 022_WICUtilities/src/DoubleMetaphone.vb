@@ -425,7 +425,7 @@ Public Class DoubleMetaphone
             ElseIf AfterNextIs("I"c, "E"c, "H"c) AndAlso Not ChunkIs("CCHU", 0) Then
                 ' The two Skips consume the second C and the letter after it. In "ACCEDE" the
                 ' C at 1 follows A, so KS is written and coding resumes at the D.
-                If (IsSecondLetter AndAlso PreviousIs("A"c)) OrElse ChunkIs("UCEE", 1) OrElse ChunkIs("UCCES", 1) Then
+                If (IsSecondLetter AndAlso PreviousIs("A"c)) OrElse ChunkIs("UCCEE", 1) OrElse ChunkIs("UCCES", 1) Then
                     ' 'WHITACRE', 'ACCEDE', 'SUCCESS'   
                     Add("KS")
                     Skip()
