@@ -34,7 +34,7 @@ Public Class EBTManageUtil
             Dim fullsql As String = _
             "DELETE FROM dbo.SCHEDULEDJOBLOG" & vbCrLf & _
             "WHERE PROCESSID = 'QUALATIAReturnFileService' AND" & vbCrLf & _
-            "LOGDTTM BETWEEN '" & startDate.ToShortDateString & "' AND '" & endDate.ToShortDateString & " 23:59.59'"
+            "LOGDTTM BETWEEN '" & startDate.ToShortDateString & "' AND '" & endDate.ToShortDateString & " 23:59:59'"
             DBHelper.ExecuteNonQuery(fullsql)
 
         Finally

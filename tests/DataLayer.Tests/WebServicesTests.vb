@@ -131,4 +131,20 @@ Public Class WebServicesTests
         Assert.Empty(listed())
     End Sub
 
+    ''' <summary>Y4 as above: a row logged in the last minute of the end day (23:59:30) goes with the Purge too.</summary>
+    <Fact>
+    Public Sub AReturnFileServiceLogRowOfTheEndDaysLastMinuteIsPurged()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO SCHEDULEDJOBLOG (LOGID, PROCESSID, LOGDTTM, LOGTEXT) VALUES (9115, 'QUALATIAReturnFileService', '" & Today.ToString("yyyy-MM-dd") & " 23:59:30', 'Return file read late')")
+        Dim service = ServiceInstance.BatchProcessService()
+        Dim listed = Function()
+                         Dim data As New WIC.Utilities.dsEBTManageUtil()
+                         data.ReadXml(New IO.StringReader(service.GetQUALATIAReturnFileServiceData(Now, Now)))
+                         Return data.EBTEODLogData.Select(Function(r) r.Item("LogText").ToString()).ToArray()
+                     End Function
+
+        Assert.Contains("Return file read late", listed())
+        service.PurgeEBTReturnFileServiceLog(Now, Now)
+        Assert.DoesNotContain("Return file read late", listed())
+    End Sub
+
 End Class
