@@ -1645,7 +1645,10 @@ Public Class CheckDocumentCustom
     End Sub
 
     Protected Overrides Sub OnEndPrint(ByVal e As System.Drawing.Printing.PrintEventArgs)
-
+        If mPrintPreviewFont IsNot Nothing Then
+            mPrintPreviewFont.Dispose()
+            mPrintPreviewFont = Nothing
+        End If
     End Sub
 
     ''' <summary>
