@@ -1857,6 +1857,7 @@ Public Class BenefitvalidatorBase
         If MemberIssuance.IsInfantFBFSixMonthOld(FDTU) Then
             FDTU = CDate(DateAdd(DateInterval.Month, 6, MemberIssuance.DateOfbirth))
             LDTU = DateSerial(Microsoft.VisualBasic.DateAndTime.Year(FDTU), Microsoft.VisualBasic.DateAndTime.Month(FDTU) + 1, FDTU.Day).AddDays(-1)
+            If LDTU > DateSerial(Microsoft.VisualBasic.DateAndTime.Year(FDTU), Microsoft.VisualBasic.DateAndTime.Month(FDTU) + 2, 0) Then LDTU = DateSerial(Microsoft.VisualBasic.DateAndTime.Year(FDTU), Microsoft.VisualBasic.DateAndTime.Month(FDTU) + 2, 0)
         End If
 
         mSelectedFoodPrescription = GetCurrentPrescription(MemberIssuance, FDTU, LDTU)
