@@ -362,6 +362,7 @@ Partial Public Class CheckProcess
                 ppdPrintPreviewDialog.StartPosition = FormStartPosition.CenterScreen
                 ppdPrintPreviewDialog.Text = "Print Preview"
                 ppdPrintPreviewDialog.ShowDialog()
+                ppdPrintPreviewDialog.Dispose()
             Else
                 checkDocument.OverlayId = BusinessRules.GetCheckOverlayId()
                 checkDocument.PrinterPassword = "PASSWORD"
