@@ -999,6 +999,7 @@ Public Class frmChecksIssuance
                     getSignature.StateWicId = mStatewicid
                     getSignature.FoodInstrumentIssuanceList = beforeFoodInstrumentIssuanceList
                     getSignature.ShowDialog()
+                    getSignature.Dispose()
 
                     Me.SetLastCheckLDTU(beforeFoodInstrumentIssuanceList)
 
