@@ -496,6 +496,7 @@ Public Class frmFoodPrescriptionSelectFormula
                     End If
                     Dim frmSrx As New frmFoodPrescriptionItemSpecRX(SPecRX, mCertEndDate, mCalcInput.targetDate)
                     Dim res As DialogResult = frmSrx.ShowDialog
+                    frmSrx.Dispose()
 
                     If res = System.Windows.Forms.DialogResult.OK Then
                         mFoodItemID = selectFormula.ID
