@@ -721,7 +721,11 @@ Public Class frmGroceryListSearch
             e.Handled = Not (WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)) Or _
                 WIC.Common.Utilities.IsSpecialCharacters(AscW(e.KeyChar)))
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            If Me.ParentForm Is Nothing Then
+                HandleException(ex, Me.Text)
+            Else
+                CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            End If
         End Try
     End Sub
 
@@ -731,7 +735,11 @@ Public Class frmGroceryListSearch
             e.Handled = Not (WIC.Common.Utilities.IsAlphaCharacter(AscW(e.KeyChar)))
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            If Me.ParentForm Is Nothing Then
+                HandleException(ex, Me.Text)
+            Else
+                CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            End If
         End Try
     End Sub
 
