@@ -11,8 +11,8 @@ Public Class Startup
     Const MessageBoxCaption As String = "Schedule Job Administration"
 
     Private Shared mLogEntryId As Integer
-    Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
     <STAThread()> _
     Public Shared Sub Main(ByVal args As String())
