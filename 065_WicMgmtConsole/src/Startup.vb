@@ -21,8 +21,8 @@ Public Class Startup
     ''' </summary>
     Private Shared mLogEntryId As Integer = 0
 
-    Public Declare Function OpenIcon Lib "user32" Alias "OpenIcon" (ByVal hwnd As Long) As Long
-    Public Declare Function SetForegroundWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hwnd As Long) As Long
+    Public Declare Function OpenIcon Lib "user32" Alias "OpenIcon" (ByVal hwnd As IntPtr) As Integer
+    Public Declare Function SetForegroundWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hwnd As IntPtr) As Integer
 
     <STAThreadAttribute()> _
     Public Shared Sub Main(ByVal args() As String)
