@@ -30,8 +30,8 @@ Public Class Startup
 
 #Region "Shared functions Member Declarations"
     'WCC022 Declaration for OpenIcon API to re-open the Application Icon
-    Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 #End Region
 
     ' The main entry point for the application.
