@@ -7,8 +7,8 @@ Public Class StartUp
     Private Const MessageBoxCaption As String = "Vendor List"
     Private Shared mLogEntryId As Integer = 0
 
-    Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
     <STAThread()> _
     Public Shared Sub Main()
