@@ -12,8 +12,8 @@ Public Class Startup
     Private Const MessageBoxCaption As String = "Financial Management"
     Private Shared mLogEntryId As Integer
     ' Declare Functions after this block.
-    Declare Function OpenIcon Lib "user32" Alias "OpenIcon" (ByVal hwnd As Long) As Long
-    Declare Function SetForegroundWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hwnd As Long) As Long
+    Declare Function OpenIcon Lib "user32" Alias "OpenIcon" (ByVal hwnd As IntPtr) As Integer
+    Declare Function SetForegroundWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hwnd As IntPtr) As Integer
     <STAThread()> _
     Public Shared Sub Main()
         Try
