@@ -51,8 +51,8 @@ Partial Public Class frmCertificationRiskFactors
 
 #Region " Win32 Declarations "
 
-    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
 #End Region
 
