@@ -37,8 +37,8 @@ Public Class Startup
 #End Region
 
 #Region " APIs "
-    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 #End Region
 
 #Region "Methods"
