@@ -19,8 +19,8 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
     ''' OpenIcon and SetForegroundWindow are user32 window calls that restore a minimized window
     ''' and bring it to the front. They take the target window's handle.
     ''' </summary>
-    Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
     ''' <summary>
     ''' InitializeComponent must run before any control field is touched, because until then
