@@ -212,8 +212,8 @@ Partial Public Class frmCertificationGuidedScript
     Private Const ReviewCertErrorHeading As String = "Certification error report for participantname"
 
     'Activate Previously opened SDF#18625
-    Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
     'Activate Previously opened SDF#18625
     'Add constants for Menu Names for SDF#19524
     Private Const Documents As String = "&Documents"
