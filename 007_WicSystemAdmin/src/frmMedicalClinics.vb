@@ -323,7 +323,8 @@ Public Class frmMedicalClinics
         Try
             ' A double-click on an unbound grid, which happens when the list was empty at load,
             ' does nothing.
-            If Not dgMedicalClinics.DataSource Is Nothing Then
+            If Not dgMedicalClinics.DataSource Is Nothing AndAlso _
+            ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.UPDATE, FeatureTypeEnum.SYSTEM_DATA_MAINT) Then
                 Dim frmMedicalClinic As New frmMedicalClinic
                 Dim MedClinicString As String
                 Dim translator As Translator
