@@ -228,6 +228,25 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({False, False, True}, seen)
     End Sub
 
+    ''' <summary>Issue 133: the income calculator the folder disables with the Income tab (DisableIncomeContact) is on again once
+    ''' the folder enables the tab (EnableIncomeContact) for a participant with a valid certification.</summary>
+    <Fact>
+    Public Sub TheIncomeCalculatorTheFolderDisablesIsOnAgainOnceTheIncomeTabIsEnabled()
+        Dim participant = Instance.ParticipantServicesAgent().GetParticipant("00000101")
+        participant.Certification = New Certification() With {.StartDate = Today.AddDays(-10), .EffectiveDate = Today.AddDays(-10), .EndDate = Today.AddDays(100)}
+        Dim pageFolder As Object = Folder("ctlIncomeHistory", New WIC.Windows.Participant.ctlIncomeHistory(), participant)
+        Dim calculatorProperty = pageFolder.GetType().GetProperty("umeIncomeCalculator", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim calculator = CType(Activator.CreateInstance(calculatorProperty.PropertyType), System.Windows.Forms.Control)
+        calculatorProperty.SetValue(pageFolder, calculator)
+        Dim seen As New List(Of Boolean)
+        For Each method In {"EnableIncomeContact", "DisableIncomeContact", "EnableIncomeContact"}
+            Run(pageFolder, method)
+            seen.Add(calculator.Enabled)
+        Next
+
+        Assert.Equal({True, False, True}, seen)
+    End Sub
+
     ''' <summary>Issue 109, Nutrition Assessment > Add Contact (062 frmInterviewAgencyContact, opened with the tab's mode): a new
     ''' contact takes the certification's start date in the guided script only, as ctlInterviewAgencyTab.CertStartDate does.</summary>
     <Fact>
