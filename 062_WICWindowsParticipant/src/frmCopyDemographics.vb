@@ -120,7 +120,6 @@ Public Class frmCopyDemographics
             ' SelectedHouseholdMemberItems, which SelectRow relies on.
             dgHouseholdMembers.AllowSorting = False
             dgHouseholdMembers.AllowNavigation = False
-            objTableStyle.Dispose()
         Catch ex As Exception
             Throw ex
         End Try
