@@ -390,7 +390,6 @@ Public Class CtlImmunizations
         Finally
             'clean
             dataTable.Dispose()
-            datagridTableStyle.Dispose()
         End Try
 
     End Sub
