@@ -136,7 +136,6 @@ Partial Public Class frmCertificationRiskFactors
 
             dgAvailableRisk.TableStyles.Add(tableStyle)
             dgAvailableRisk.AllowSorting = True
-            tableStyle.Dispose()
 
             tableStyle = New DataGridTableStyle
             tableStyle.RowHeadersVisible = False
@@ -146,7 +145,6 @@ Partial Public Class frmCertificationRiskFactors
 
             dgSelectedRisk.TableStyles.Add(tableStyle)
             dgSelectedRisk.AllowSorting = True
-            tableStyle.Dispose()
 
 
         Catch ex As Exception
