@@ -94,7 +94,6 @@ Public Class frmHouseholdHistory
             ' is loaded.
             dgHouseholdHistory.AllowSorting = False
             dgHouseholdHistory.AllowNavigation = False
-            tableStyle.Dispose()
         Catch ex As Exception
             Throw ex
         End Try
