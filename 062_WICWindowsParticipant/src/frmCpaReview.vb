@@ -77,8 +77,6 @@ Private Sub BindAlertsToGrid()
 
     dgCpaReviewList.AllowSorting = True
     dgCpaReviewList.AllowNavigation = False
-
-    alertListStyle.Dispose()
 End Sub
 
 Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
