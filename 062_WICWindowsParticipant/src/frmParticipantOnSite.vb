@@ -222,6 +222,7 @@ Public Class frmParticipantOnSite
 
                                     Dim discrepancyForm As New frmExternalUpdateDiscrepancy(AutoUpdate)
                                     Dim approvalResult As DialogResult = discrepancyForm.ShowDialog
+                                    discrepancyForm.Dispose()
                                     If approvalResult = System.Windows.Forms.DialogResult.Cancel Then
                                         Continue For 'should skip processing this participant
                                     ElseIf approvalResult = System.Windows.Forms.DialogResult.No Then
