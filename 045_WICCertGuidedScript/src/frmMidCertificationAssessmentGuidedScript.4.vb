@@ -450,10 +450,9 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                 .Append(mResourceManager.GetString(10022D))
                 .Append(vbNewLine)
                 .Append(lParticipantName.ToString)
-                ' StringBuilder.Replace acts on the whole message built so far, so every "27"
-                ' in it, including any in the member lines above, is replaced by the
-                ' allowed-days rule.
-                .Append(mResourceManager.GetString(10023D)).Replace("27", BusinessRules.GetAllowFutureBenefitsWithinDays)
+                ' Only the resource text has its "27" replaced by the allowed-days rule; the
+                ' member lines above are left as they are.
+                .Append(mResourceManager.GetString(10023D).Replace("27", CStr(BusinessRules.GetAllowFutureBenefitsWithinDays)))
             End With
             MsgBox(lMessageToUser.ToString, MsgBoxStyle.Exclamation, MessageBoxCaption)
         End If
