@@ -138,7 +138,7 @@ Partial Public Class CheckProcess
                             If showMsgBoxes Then
                                 ' The literal "27" in the resource text is swapped for the
                                 ' configured day count.
-                                MsgBox(mResourceManager.GetString("BC10464").Replace(STATEWICID, curMemberIssuance.StateWicId).Replace(LASTNAME, curMemberIssuance.LastName & ", ").Replace(FIRSTNAME, curMemberIssuance.FirstName).Replace(NEWLINE, vbCrLf).Replace("27", BusinessRules.GetAllowFutureBenefitsWithinDays()), MsgBoxStyle.Information, ISSUECHECKSTITLE)
+                                MsgBox(mResourceManager.GetString("BC10464").Replace("27", BusinessRules.GetAllowFutureBenefitsWithinDays()).Replace(STATEWICID, curMemberIssuance.StateWicId).Replace(LASTNAME, curMemberIssuance.LastName & ", ").Replace(FIRSTNAME, curMemberIssuance.FirstName).Replace(NEWLINE, vbCrLf), MsgBoxStyle.Information, ISSUECHECKSTITLE)
                             Else
                                 curMemberIssuance.ErrorText = "The difference between the Last Date to Use and current system date is not " & LocalCache.BusinessRules.GetAllowFutureBenefitsWithinDays().ToString & " days or less."
                             End If
