@@ -244,9 +244,8 @@ Partial Public Class frmBuildMasterCalendar
         Dim holiday As Holiday
         Dim resourceSchedule As ResourceSchedule
         Dim filters As Filters = New Filters()
-        ' The string is month/day/year, for example "3/01/2024". CDate parses it with the
-        ' current culture, so this relies on a culture that reads the month first.
-        Dim start As DateTime = CDate(cboMonth.SelectedValue & "/01/" & cboYear.Text)
+        ' The first day of the chosen month, for example 3/01/2024.
+        Dim start As DateTime = New Date(CInt(cboYear.Text), CInt(cboMonth.SelectedValue), 1)
         Dim dayNote As Note
         Dim notes As String
 
@@ -360,7 +359,7 @@ Partial Public Class frmBuildMasterCalendar
             Me.Text = Title
             ' Same month-first date string as in ShowMasterCalendar. The selected clinic,
             ' month and year together decide what is fetched.
-            selectedDate = CDate(cboMonth.SelectedValue & "/01/" & cboYear.Text)
+            selectedDate = New Date(CInt(cboYear.Text), CInt(cboMonth.SelectedValue), 1)
             firstDay = uciCalendarInfo.GetDay(selectedDate, True)
             ' True makes the calendar create the Day objects if they do not exist yet.
             lastDay = uciCalendarInfo.GetDay(selectedDate.AddDays(30), True)
@@ -550,7 +549,7 @@ Partial Public Class frmBuildMasterCalendar
         mTranslator = New Translator
 
         Try
-            selectedDate = CDate(cboMonth.SelectedValue & "/01/" & cboYear.Text)
+            selectedDate = New Date(CInt(cboYear.Text), CInt(cboMonth.SelectedValue), 1)
             frmClearBusinessDays.AgencyId = mCurrentAgencyId
             frmClearBusinessDays.ClinicId = cboClinic.SelectedValue
             frmClearBusinessDays.ClinicName = cboClinic.Text
@@ -633,7 +632,7 @@ Partial Public Class frmBuildMasterCalendar
             frmClearClassSchedules.AgencyId = mCurrentAgencyId
             frmClearClassSchedules.ClinicId = cboClinic.SelectedValue
             frmClearClassSchedules.ClinicName = cboClinic.Text
-            selectedDate = CDate(cboMonth.SelectedValue & "/01/" & cboYear.Text)
+            selectedDate = New Date(CInt(cboYear.Text), CInt(cboMonth.SelectedValue), 1)
             If frmClearClassSchedules.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 ' Refetches the month and redraws without calling Initialize, so the look and
                 ' the menu states are not reset here.
@@ -681,7 +680,7 @@ Partial Public Class frmBuildMasterCalendar
             frmClearResourceSchedules.AgencyId = mCurrentAgencyId
             frmClearResourceSchedules.ClinicId = cboClinic.SelectedValue
             frmClearResourceSchedules.ClinicName = cboClinic.Text
-            selectedDate = CDate(cboMonth.SelectedValue & "/01/" & cboYear.Text)
+            selectedDate = New Date(CInt(cboYear.Text), CInt(cboMonth.SelectedValue), 1)
             If frmClearResourceSchedules.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 ' The month is fetched into the existing mAppointmentMasters, and Initialize
                 ' then replaces it with a fresh fetch.
@@ -1277,7 +1276,7 @@ Partial Public Class frmBuildMasterCalendar
                         ' For a March view this gives selectedDate 03/01, daysInMonth 31 and
                         ' maxDate 03/31. Toggle is enabled for any non-business day inside the
                         ' chosen month, and every other item is disabled.
-                        Dim selectedDate As DateTime = CDate(cboMonth.SelectedValue & "/01/" & cboYear.Text)
+                        Dim selectedDate As DateTime = New Date(CInt(cboYear.Text), CInt(cboMonth.SelectedValue), 1)
                         Dim daysInMonth As Integer = DateTime.DaysInMonth(selectedDate.Year, selectedDate.Month)
                         Dim maxDate As DateTime = selectedDate.AddDays(daysInMonth - 1)
                         ' if date within dropdown value, then enable toggle day as holiday menu item
