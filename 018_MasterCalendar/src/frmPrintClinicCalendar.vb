@@ -100,9 +100,8 @@ Public Class frmPrintClinicCalendar
             sb.Append(" ")
             sb.Append(userName.FirstName)
 
-            ' Builds the first day of the chosen month as month/01/year text, using the month
-            ' list's ExternalID value.
-            beginDate = CDate(Me.cboMonth.SelectedValue.ToString & "/01/" & Me.nudYear.Value.ToString)
+            ' Builds the first day of the chosen month from the month list's ExternalID value.
+            beginDate = New Date(CInt(Me.nudYear.Value), CInt(Me.cboMonth.SelectedValue), 1)
             ' The range covers whole months, ending on the last day of the final month. For
             ' example, March 2024 with 3 months gives 5/01/2024, plus 31 - 1 days, so 5/31/2024.
             endDate = beginDate.AddMonths(Me.umeNumberOfMonths.Value - 1)
