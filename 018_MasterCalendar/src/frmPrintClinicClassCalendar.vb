@@ -305,7 +305,7 @@ Public Class frmPrintClinicClassCalendar
 
             End If
         Catch ex As Exception
-            HandleException(ex, Me.Text)
+            Throw
         Finally
             reportParameter = Nothing
             clinicClassCalendar = Nothing
@@ -365,8 +365,8 @@ Public Class frmPrintClinicClassCalendar
 
         Try
             Me.Verify()
-            ' Runs only when Verify did not throw. The method handles its own errors and the
-            ' no-data case, so OK is set once verification passes.
+            ' Runs only when Verify did not throw. The method handles the no-data case and
+            ' rethrows its errors, so OK is set only when it completes.
             Me.GenerateClinicClassReport()
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
