@@ -122,4 +122,24 @@ Public Class MasterCalendarJobTests
         Assert.Equal({"011 Founders Day Observed", "012 Founders Day Observed"}, saved.Select(Function(r) r("SERVICESITEID") & " " & r("DESCRIPTION")))
     End Sub
 
+    <Fact>
+    Public Sub NarrowedHoursThatNowStartAfterAResourcesScheduleAreFoundToCutIntoIt()
+        Dim day As Date = mMonday.AddDays(28)
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO RESOURCESCHEDULE (AGENCYID, SERVICESITEID, APPOINTMENTRESOURCEID, AVAILABILITYDATE, STARTTIME, ENDTIME, AVAILABILITYCOLUMNS) VALUES ('010', '011', 2, '" & day.ToString("yyyy-MM-dd") & "', '0900', '1100', 1)")
+        Dim hour As New WIC.Calendar.BusinessHour()
+        hour.AgencyId = "010"
+        hour.ClinicId = "011"
+        hour.BusinessDate = day
+        hour.StartTime = "08:00 AM"
+        hour.EndTime = "05:00 PM"
+
+        Using dialog As New MasterCalendar.frmUpdateBusinessHours()
+            dialog.BusinessHour = hour
+            dialog.Controls.Find("umeStartTime", True).Single().Text = "10:00 AM"
+            dialog.Controls.Find("umeEndTime", True).Single().Text = "05:00 PM"
+
+            Assert.True(CBool(GetType(MasterCalendar.frmUpdateBusinessHours).GetMethod("ResourcesSchedulesExist", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog, Nothing)))
+        End Using
+    End Sub
+
 End Class
