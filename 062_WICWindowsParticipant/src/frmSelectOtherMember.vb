@@ -80,7 +80,7 @@ Public Class frmSelectOtherMember
     'Restores a minimized window to original size
     '*******************************************************************************
     <System.Runtime.InteropServices.DllImport("user32", EntryPoint:="OpenIcon", ExactSpelling:=True, CharSet:=System.Runtime.InteropServices.CharSet.Ansi, SetLastError:=True)> _
-    Public Shared Function OpenIcon(ByVal hwnd As Long) As Long
+    Public Shared Function OpenIcon(ByVal hwnd As IntPtr) As Integer
     End Function
 
 #End Region
@@ -91,7 +91,7 @@ Public Class frmSelectOtherMember
     'activates the window.
     '*******************************************************************************
     <System.Runtime.InteropServices.DllImport("user32", EntryPoint:="SetForegroundWindow", ExactSpelling:=True, CharSet:=System.Runtime.InteropServices.CharSet.Ansi, SetLastError:=True)> _
-    Public Shared Function SetForegroundWindow(ByVal hwnd As Long) As Long
+    Public Shared Function SetForegroundWindow(ByVal hwnd As IntPtr) As Integer
     End Function
 
 #End Region
