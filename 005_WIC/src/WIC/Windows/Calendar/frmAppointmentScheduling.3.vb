@@ -691,14 +691,14 @@ Namespace WIC.Windows.Calendar
             Catch ex As Exception
 
                 'More resource columns than allowed means the resource is overbooked
-                If InStr(ex.Message, "outside the bounds", CompareMethod.Text) > 0 Then
-                    ' Reached when an index past 5 hits arrScheduled; the match is on the
-                    ' runtime's message text for that exception. The value returned is whatever
-                    ' maxColIndex held, which is 0 if the throw came from the first loop.
+                If TypeOf ex Is IndexOutOfRangeException Then
+                    ' Reached when an index past 5 hits arrScheduled. The value returned is
+                    ' whatever maxColIndex held, which is 0 if the throw came from the first loop.
                     Me.OverBooked = True
                     Me.IsScheduled = False
                     Return maxColIndex
                 End If
+                Throw
 
             End Try
 
