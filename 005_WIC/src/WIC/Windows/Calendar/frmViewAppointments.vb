@@ -1156,7 +1156,7 @@ Namespace WIC.Windows.Calendar
                     End If
 
                     ' If not "Group Topic" then schedule as individual appointment.
-                    If mScheduleListItem.GroupTopic.Equals(String.Empty) Then
+                    If mScheduleListItem.GroupTopic = "" Then
 
                         Dim frmAppointmentsToSchedule As New frmAppointmentsToSchedule
                         Dim ApptInfo As New AppointmentInfo
