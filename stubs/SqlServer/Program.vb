@@ -71,6 +71,10 @@ Module Program
     Public Function OpenDatabase(ByVal name As String) As SqliteConnection
         Dim file As String = Path.Combine(DataFolder, name & ".db")
         SyncLock CreateLock
+            If Not System.IO.File.Exists(file) AndAlso System.IO.File.Exists(TemplateFile(name)) Then
+                System.IO.File.Copy(TemplateFile(name), file)
+                Log("made database " & file & " from " & TemplateFile(name))
+            End If
             If Not System.IO.File.Exists(file) Then
                 Try
                     Using conn As New SqliteConnection("Data Source=" & file & ";Version=3;")
@@ -91,11 +95,41 @@ Module Program
                     Throw
                 End Try
                 Log("made database " & file)
+                ' Kept as the template of the next database of this name made from the same files (a rename, so
+                ' that another stand-in never copies half a file).
+                Dim part As String = TemplateFile(name) & "." & Guid.NewGuid().ToString("N")
+                Directory.CreateDirectory(Path.GetDirectoryName(part))
+                System.IO.File.Copy(file, part)
+                Try
+                    System.IO.File.Move(part, TemplateFile(name))
+                Catch ex As IOException
+                    System.IO.File.Delete(part)
+                End Try
             End If
         End SyncLock
         Dim c As New SqliteConnection("Data Source=" & file & ";Version=3;")
         c.Open()
         Return c
+    End Function
+
+    Private mFilesHash As String
+
+    ''' <summary>
+    ''' Where a database made from schema.sql is kept for the next one of that name: the temp folder, under a hash of
+    ''' the db folder's files and of this program, as both decide what the made file holds.
+    ''' </summary>
+    Private Function TemplateFile(ByVal name As String) As String
+        If mFilesHash Is Nothing Then
+            Using sha As System.Security.Cryptography.SHA256 = System.Security.Cryptography.SHA256.Create()
+                For Each f In Directory.GetFiles(DbFolder, "*", SearchOption.AllDirectories).OrderBy(Function(x) x, StringComparer.Ordinal).Concat({GetType(Program).Assembly.Location})
+                    Dim bytes As Byte() = Encoding.UTF8.GetBytes(f).Concat(System.IO.File.ReadAllBytes(f)).ToArray()
+                    sha.TransformBlock(bytes, 0, bytes.Length, Nothing, 0)
+                Next
+                sha.TransformFinalBlock(New Byte() {}, 0, 0)
+                mFilesHash = BitConverter.ToString(sha.Hash).Replace("-", "")
+            End Using
+        End If
+        Return Path.Combine(Path.GetTempPath(), "SqlServerStandIn", mFilesHash & "-" & name & ".db")
     End Function
 
     Public Sub Exec(ByVal conn As SqliteConnection, ByVal sql As String)
