@@ -35,6 +35,7 @@ count() {
 # by side, each shard in its own copy of the run folders, with its own temp folder and display.
 shards=$(nproc); [ "$shards" -le 4 ] || shards=4
 work=$(mktemp -d)
+trap 'rm -rf "$work"' EXIT
 classes=$(csharp -r:bin/xunit.core.dll -e 'foreach (var t in System.Reflection.Assembly.LoadFrom("bin/DataLayer.Tests.dll").GetTypes()) if (!t.IsAbstract && t.GetMethods().Any(m => m.GetCustomAttributes(true).Any(a => a is Xunit.FactAttribute))) print(t.FullName);' | sort)
 [ -n "$classes" ] || { echo "no test classes in bin/DataLayer.Tests.dll"; exit 1; }
 for k in $(seq 0 $((shards - 1))); do
@@ -51,7 +52,6 @@ wait
 for k in $(seq 0 $((shards - 1))); do
     count "$(cat "$work/$k.log")" "DataLayer.Tests (shard $k)"
 done
-rm -rf "$work"
 
 for dll in bin/*.Tests.dll; do
     [ "$dll" != bin/DataLayer.Tests.dll ] || continue
