@@ -92,7 +92,7 @@ Public Class Emailer
 
     Public Sub Send()
         Validate()
-        Dim mm As New MailMessage
+        Using mm As New MailMessage
         mm.From = New MailAddress(FromAddress)
         mm.Body = Body
         mm.Subject = Subject
@@ -113,8 +113,10 @@ Public Class Emailer
                 End If
             End If
         End If
-        Dim SMTP As New SmtpClient(sSmtpServer, iPort)
+        Using SMTP As New SmtpClient(sSmtpServer, iPort)
         SMTP.Send(mm)
+        End Using
+        End Using
     End Sub
 
     ''' <summary>
