@@ -23,7 +23,7 @@ Namespace Mapping
             mappings.Add(New FieldMapping("QuestionNumber", "QUESTIONNBR", True, "Int32", DataType.Int32, 5))
             mappings.Add(New FieldMapping("LanguageCode", "LANGUAGECD", True, "String", DataType.String, 2))
 
-            mappings.Add(New FieldMapping("QuestionText", "QUESTIONTEXT", True, "String", DataType.String, 1000))
+            mappings.Add(New FieldMapping("QuestionText", "QUESTIONTEXT", False, "String", DataType.String, 1000))
             ' IsMemoOnly is a Boolean property held in a one-character string column.
             mappings.Add(New FieldMapping("IsMemoOnly", "MEMOONLYIND", False, "Boolean", DataType.String, 1))
 
