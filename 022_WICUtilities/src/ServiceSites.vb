@@ -54,9 +54,18 @@ Public Class ServiceSites
       siteFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("AgencyId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, assignedLocation.AgencyId), DRALENIA.BPDS.DataAccess.ComparerType.And)
       siteFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("ServiceSiteId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, assignedLocation.ClinicId), DRALENIA.BPDS.DataAccess.ComparerType.And)
       foundSites = CType(Search(siteFilters), ServiceSites)
-      If Not userSites.Contains(siteFilters) Then
-        userSites.AddRange(foundSites)
-      End If
+      For Each foundSite As ServiceSite In foundSites
+        Dim alreadyAdded As Boolean = False
+        For Each existingSite As ServiceSite In userSites
+          If existingSite.ServiceSiteId = foundSite.ServiceSiteId And existingSite.AgencyId = foundSite.AgencyId Then
+            alreadyAdded = True
+            Exit For
+          End If
+        Next
+        If Not alreadyAdded Then
+          userSites.Add(foundSite)
+        End If
+      Next
     Next
     Return userSites
   End Function
