@@ -388,8 +388,8 @@ Public Class SystemManager
             For Each columnInfo As ColumnInfo In columnInfoItems
 
                 Dim columnElement As XmlElement = exportDoc.CreateElement(ColumnElementName)
+                columnWidth = CType(Math.Round(180 / columnInfoItems.Count), Integer)
                 If columnInfo.ColumnWidth >= 180 Then
-                    columnWidth = CType(Math.Round(180 / columnInfoItems.Count), Integer)
                     columnElement.SetAttribute(ColumnAttributeWidth, CStr(columnWidth))
                 Else
                     columnElement.SetAttribute(ColumnAttributeWidth, CStr(columnInfo.ColumnWidth))
@@ -446,7 +446,7 @@ Public Class SystemManager
                                             End If
 
                                             If iSpot = 0 AndAlso Not Columnnames(1) = formattedString Then
-                                                cellElement2.InnerText = CStr(dtr.Item(columnIndex2))
+                                                cellElement2.InnerText = Convert.ToString(dtr.Item(columnIndex2))
                                             End If
 
                                             singleRowElement2.AppendChild(cellElement2)
@@ -611,7 +611,11 @@ Public Class SystemManager
             DBHelper.Save(referenceDictionaryItem)
             Return referenceDictionaryItem
         Catch ex As Exception
-            Throw New Exception("ItemAlreadyExists")
+            Dim sqlEx As SqlClient.SqlException = TryCast(ex.GetBaseException(), SqlClient.SqlException)
+            If sqlEx IsNot Nothing AndAlso (sqlEx.Number = 2627 OrElse sqlEx.Number = 2601) Then
+                Throw New Exception("ItemAlreadyExists")
+            End If
+            Throw
         Finally
             If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                 DBHelper.DatabaseConnection.Close()
@@ -868,10 +872,10 @@ Public Class SystemManager
         Try
             DBHelper.BeginTrans()
             Dim sSQL As String
-            sSQL = "Delete dbo.LocalMunicipality where CountyCd = " & county.CountyCode
+            sSQL = "Delete dbo.LocalMunicipality where CountyCd = '" & Replace(county.CountyCode, "'", "''") & "'"
 
             DBHelper.ExecuteNonQuery(sSQL)
-            sSQL = "Delete dbo.LegalMunicipality where CountyCd = " & county.CountyCode
+            sSQL = "Delete dbo.LegalMunicipality where CountyCd = '" & Replace(county.CountyCode, "'", "''") & "'"
             DBHelper.ExecuteNonQuery(sSQL)
             DBHelper.Delete(county)
 
@@ -1487,10 +1491,9 @@ Public Class SystemManager
             Throw ex
         Finally
 
-            'The condition check is removed because the where Database connection process is suspended the Connection is not closed. 
-            If sqlconn.State = ConnectionState.Open Then
+            'The shared connection is closed only when no transaction is active.
+            If Not DBHelper.inTransaction AndAlso sqlconn.State = ConnectionState.Open Then
                 sqlconn.Close()
-                sqlconn.Dispose()
             End If
             sqlcmd.Dispose()
         End Try
@@ -2178,7 +2181,7 @@ Public Class SystemManager
                 param.Value = DBNull.Value
             End If
             param = cmdSave.Parameters.Add("WICStores", SqlDbType.Decimal, 10)
-            If IsDBNull(WICStores) Then
+            If WICStores Is Nothing OrElse WICStores.Trim = "" Then
                 param.Value = 0
             Else
                 param.Value = CDec(WICStores)
@@ -2186,7 +2189,7 @@ Public Class SystemManager
 
 
             param = cmdSave.Parameters.Add("NonWICStores", SqlDbType.Decimal, 10)
-            If IsDBNull(NonWICStores) Then
+            If NonWICStores Is Nothing OrElse NonWICStores.Trim = "" Then
                 param.Value = 0
             Else
                 param.Value = CDec(NonWICStores)
@@ -2819,11 +2822,14 @@ Public Class SystemManager
                 OfflineStr = "N"
                 Dim Conn As SqlClient.SqlConnection = GetConnectionToLocalDB()
                 If Conn IsNot Nothing Then
-                    Dim cmd As New SqlClient.SqlCommand
-                    cmd.Connection = Conn
-                    cmd.CommandText = "SELECT dbo.ClinicIsOffline('" + Replace(AgencyID, "'", "''") + "', '" + Replace(ServiceSiteID, "'", "''") + "')"
-                    cmd.CommandType = CommandType.Text
-                    OfflineStr = CStr(cmd.ExecuteScalar)
+                    Using Conn
+                        Using cmd As New SqlClient.SqlCommand
+                            cmd.Connection = Conn
+                            cmd.CommandText = "SELECT dbo.ClinicIsOffline('" + Replace(AgencyID, "'", "''") + "', '" + Replace(ServiceSiteID, "'", "''") + "')"
+                            cmd.CommandType = CommandType.Text
+                            OfflineStr = CStr(cmd.ExecuteScalar)
+                        End Using
+                    End Using
                 End If
                 If OfflineStr = "Y" Then
                     OfflineAlready = True

@@ -189,6 +189,14 @@ Public Class ReferenceUtilityJobTests
     End Sub
 
     <Fact>
+    Public Sub AContactSavedWithoutStoreCountsIsSaved()
+        ' As a contact is saved with its WIC and non-WIC store counts left empty (and no birth date, 1/1/1900).
+        Dim contactId As Integer = New WIC.Utilities.SystemManager().SaveContact(0, "", "Ana", "", "Reyes", "", "6175550100", "", "", "", "", "", "", "", "", #1/1/1900#)
+
+        Assert.True(contactId > 0)
+    End Sub
+
+    <Fact>
     Public Sub TheBaseFoodCategoryLimitsOfferTheDistributionsTheirLimitsHold()
         ' As the base food category limits window (U1) fills its Distribution list and shows each limit's distribution.
         Dim limits As WIC.FoodInstruments.dsBASEFOODCATEGORYLIMITS = New WIC.FoodInstruments.FoodInstrumentsManager().GetBaseFoodCategoryLimits("")

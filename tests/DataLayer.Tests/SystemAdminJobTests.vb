@@ -38,6 +38,22 @@ Public Class SystemAdminJobTests
         Assert.False(String.IsNullOrEmpty(listed(0).ApplicationEnd))
     End Sub
 
+    ''' <summary>Logging off the other users of a clinic ends their sessions, and the manager's next call still works.</summary>
+    <Fact>
+    Public Sub LoggingOffTheOtherUsersOfAClinicEndsTheirSessionsAndTheManagerGoesOn()
+        Dim other As AccessLogItem = Entry(Date.Today)
+        other.UserId = "clinic2"
+        Call New SecurityManager().LogSystemEntry(other)
+        Dim sites As New WIC.Utilities.ServiceSites()
+        sites.Add(New WIC.Utilities.ServiceSite() With {.AgencyId = "000", .ServiceSiteId = "000"})
+        Dim manager As New WIC.Utilities.SystemManager()
+        Assert.True(manager.IsClinicUsedByAnotherUser(sites, "clinic1"))
+
+        manager.LogoffOtherUsers("000", "000", "clinic1")
+
+        Assert.False(manager.IsClinicUsedByAnotherUser(sites, "clinic1"))
+    End Sub
+
     ''' <summary>Y3: a process's log saved as the log window saves it is listed among the agency's event logs.</summary>
     <Fact>
     Public Sub AProcessLogSavedIsListedAmongTheAgencysEventLogs()
