@@ -492,7 +492,7 @@ Public Class dsViolationClassification
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnviolationClassification}, true))
             Me.columnviolationClassification.AllowDBNull = false
             Me.columnviolationClassification.Unique = true
-            Me.columnfirstOccuranceFineAmount.ReadOnly = true
+            Me.columnfirstOccuranceFineAmount.ReadOnly = false
             Me.columnfirstOccuranceFineAmount.DefaultValue = CType(0,Double)
         End Sub
         
