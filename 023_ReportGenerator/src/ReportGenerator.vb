@@ -298,7 +298,7 @@ Public Class ColumnarReportDocument
       End If
 
     Loop
-    If Not line = Nothing Then
+    If mColumnDataReader.Peek() <> -1 Then
       ev.HasMorePages = True
     Else
       ev.HasMorePages = False
@@ -306,9 +306,11 @@ Public Class ColumnarReportDocument
 
   End Sub
   Protected Overrides Sub OnEndPrint(ByVal e As System.Drawing.Printing.PrintEventArgs)
+    MyBase.OnEndPrint(e)
     mColumnDataReader.Close()
   End Sub
   Protected Overrides Sub OnBeginPrint(ByVal e As System.Drawing.Printing.PrintEventArgs)
+    MyBase.OnBeginPrint(e)
     Dim landscape As Boolean
     landscape = DefaultPageSettings.Landscape
     ' The reader and page count are reset on every print run, so the same document can be printed
