@@ -21,8 +21,8 @@ Public Class UltraMaskedEditControl
         MyBase.New()
         InitializeComponent()
         ' Set after InitializeComponent so it lands on the finished appearance; disabled text
-        ' then uses the system inactive caption text colour, which gives the light gray look.
-        Me.Appearance.ForeColorDisabled = System.Drawing.SystemColors.InactiveCaptionText
+        ' then uses light gray.
+        Me.Appearance.ForeColorDisabled = System.Drawing.Color.LightGray
     End Sub
 #End Region
 
