@@ -282,7 +282,7 @@ Partial Class ctlReportColumnSelect
         Me.txtSubHeading1.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtSubHeading1.Font = New System.Drawing.Font("Courier New", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtSubHeading1.Location = New System.Drawing.Point(8, 44)
-        Me.txtSubHeading1.MaxLength = 31
+        Me.txtSubHeading1.MaxLength = 80
         Me.txtSubHeading1.Name = "txtSubHeading1"
         Me.txtSubHeading1.Size = New System.Drawing.Size(436, 17)
         Me.txtSubHeading1.TabIndex = 2
