@@ -300,15 +300,14 @@ Public Class ctlReportColumnSelect
             ' For example, TableName "VENDOR" and ColumnName "ID" become "VENDOR.ID".
             oColumnInfo.ColumnName = oColumnInfo.TableName & "." & oColumnInfo.ColumnName
 
-            mReportUtils.SelectedColumnInfo.Add(oColumnInfo)
-
             'Added method to set the sorting to ascending
             lvSelectedColumns.Sorting = SortOrder.Ascending
 
             ' The list view column is sized from the typed width plus 100, while ColumnWidth above
             ' comes from the heading length and the field size. With a typed 8 the column is 108
             ' wide.
-            lvSelectedColumns.Columns.Add(oColumnInfo.ColumnHeading, CInt(txtColumnWidth.Text) + 100, HorizontalAlignment.Left)
+            lvSelectedColumns.Columns.Add(oColumnInfo.ColumnHeading, CInt(Val(txtColumnWidth.Text)) + 100, HorizontalAlignment.Left)
+            mReportUtils.SelectedColumnInfo.Add(oColumnInfo)
 
             If mReportUtils.SelectedColumnInfo Is Nothing OrElse mReportUtils.SelectedColumnInfo.Count = 0 Then
                 btnClearAllColumn.Enabled = False
@@ -388,6 +387,9 @@ Public Class ctlReportColumnSelect
     ''' </summary>
     Private Sub txtColumnHeading_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtColumnHeading.TextChanged
         'if the leaningth is greater than that provided then adjust the column width
+        If mColumnInfoItems Is Nothing OrElse lstFieldName.SelectedIndex < 0 Then
+            Exit Sub
+        End If
         If Len(txtColumnHeading.Text) > mColumnInfoItems.Item(lstFieldName.SelectedIndex).ColumnLength Then
             txtColumnWidth.Text = Len(txtColumnHeading.Text)
         Else
