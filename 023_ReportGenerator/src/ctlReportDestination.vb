@@ -269,7 +269,7 @@ Public Class ctlReportDestination
 
 
         'adds the sort column information
-        If mSortColumn <> String.Empty Then
+        If mSortColumn <> String.Empty AndAlso mSortColumn.StartsWith(" order by " & cboSortOrder.Text & " ") Then
             sbSQL.Append(mSortColumn)
         ElseIf cboSortOrder.Text <> String.Empty Then
             sbSQL.Append(" order by ")
@@ -349,6 +349,7 @@ Public Class ctlReportDestination
             Else
                 reportDefinitionOrientation.InnerText = "P"
             End If
+            reportDefinitionPageSettings.AppendChild(reportDefinitionOrientation)
 
             reportDefinitionMargin = mReportDefinitionDocument.CreateElement(MarginsElementName)
             reportDefinitionMargin.SetAttribute(LeftAttributeName, CType(mPageSettings.Margins.Left, String))
@@ -437,6 +438,7 @@ Public Class ctlReportDestination
             Dim index As Integer
 
             excelApp = CreateObject("Excel.application")
+            fileExists = True
 
             excelApp.SheetsInNewWorkbook = 1
             excelBook = excelApp.Workbooks.Add()
@@ -526,11 +528,12 @@ Public Class ctlReportDestination
         Catch ex As Exception
             excelSheet.Delete()
             excelBook.Close(False, , False)
+            Throw
         Finally
             excelSheet = Nothing
             excelBook = Nothing
 
-            If fileExists Then
+            If fileExists AndAlso excelApp IsNot Nothing Then
                 excelApp.Quit()
                 excelApp = Nothing
             End If
@@ -852,7 +855,7 @@ Public Class ctlReportDestination
                         result = result & "<td>"
                         columnElement = CType(columnElements.Item(index), System.Xml.XmlElement)
                         alignment = columnElement.GetAttributeNode("align").InnerText
-                        result = result & "<b><" & alignment & ">" & columnElement.InnerText & "</" & alignment & "></b>"
+                        result = result & "<div align=""" & alignment & """><b>" & columnElement.InnerText & "</b></div>"
                         result = result & "</td>"
                     Next
 
@@ -1069,6 +1072,7 @@ Public Class ctlReportDestination
         Me.Cursor = Cursors.WaitCursor
 
         Try
+            mOptionsChanged = True
             ' Flip the sort direction and update sorting image.
             If (mSortDirectionAscending) Then
                 mSortDirectionAscending = False
@@ -1106,6 +1110,10 @@ Public Class ctlReportDestination
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         End Try
 
+    End Sub
+
+    Private Sub Options_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSkipLinesBetweenGroup.CheckedChanged, chkEliminateDuplicateRows.CheckedChanged, chkEliminateDuplicateColumns.CheckedChanged, chkIncludePageNumbers.CheckedChanged, cboSortOrder.SelectedIndexChanged, cboSortOrder.TextChanged
+        mOptionsChanged = True
     End Sub
 
 #End Region
