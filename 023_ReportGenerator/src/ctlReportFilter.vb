@@ -142,8 +142,8 @@ Public Class ctlReportFilter
                     umeValue1.InputMask = strInputMask.PadRight(columnLength, NumericMask)
                     umeValue2.InputMask = strInputMask.PadRight(columnLength, NumericMask)
                 Else
-                    umeValue1.InputMask = strInputMask.PadRight(precision - 1, NumericMask) & "." & strInputMask.PadRight(scale, NumericMask)
-                    umeValue2.InputMask = strInputMask.PadRight(precision - 1, NumericMask) & "." & strInputMask.PadRight(scale, NumericMask)
+                    umeValue1.InputMask = strInputMask.PadRight(precision - scale, NumericMask) & "." & strInputMask.PadRight(scale, NumericMask)
+                    umeValue2.InputMask = strInputMask.PadRight(precision - scale, NumericMask) & "." & strInputMask.PadRight(scale, NumericMask)
                 End If
             Case DataTypeFloat
                 umeValue1.InputMask = strInputMask.PadRight(columnLength, NumericMask)
@@ -161,8 +161,13 @@ Public Class ctlReportFilter
                 umeValue1.InputMask = strInputMask.PadRight(columnLength, CharacterMask)
                 umeValue2.InputMask = strInputMask.PadRight(columnLength, CharacterMask)
             Case DataTypeDecimal
-                umeValue1.InputMask = strInputMask.PadRight(columnLength, CharacterMask)
-                umeValue2.InputMask = strInputMask.PadRight(columnLength, CharacterMask)
+                If scale = 0 Then
+                    umeValue1.InputMask = strInputMask.PadRight(columnLength, NumericMask)
+                    umeValue2.InputMask = strInputMask.PadRight(columnLength, NumericMask)
+                Else
+                    umeValue1.InputMask = strInputMask.PadRight(precision - scale, NumericMask) & "." & strInputMask.PadRight(scale, NumericMask)
+                    umeValue2.InputMask = strInputMask.PadRight(precision - scale, NumericMask) & "." & strInputMask.PadRight(scale, NumericMask)
+                End If
         End Select
     End Sub
 
@@ -295,7 +300,7 @@ Public Class ctlReportFilter
             For idxx = 0 To taab.Length - 1
                 If taab(idxx).IndexOf(".") >= 0 Then
                     strTableName = taab(idxx).Substring(0, taab(idxx).IndexOf("."))
-                    If Not mTableNames.ContainsKey(strTableName) Then
+                    If Not mTableNames.ContainsKey(strTableName.Trim) Then
                         mTableNames.Add(strTableName.Trim, strTableName.Trim)
                     End If
                 End If
@@ -346,7 +351,7 @@ Public Class ctlReportFilter
 
         Else
             sbSelect.Append("select * from " & cboTableName.Text)
-            mTableNames.Add(cboTableName.Text, cboTableName.Text)
+            mTableNames(cboTableName.Text) = cboTableName.Text
         End If
         Dim xmlTrans As New DataAccess.Translator
         Dim strWhereClause As New StringBuilder
@@ -371,7 +376,7 @@ Public Class ctlReportFilter
         End If
         If hasFailed Then
             Dim strTempResult As String = ""
-            xmlTrans.fromXML(strBuffer, (strTempResult))
+            xmlTrans.fromXML(strBuffer, strTempResult)
             Dim sbMessage As New StringBuilder
             sbMessage.Append(strTempResult)
             sbMessage.Append(vbNewLine)
