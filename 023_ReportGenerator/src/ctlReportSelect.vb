@@ -110,8 +110,8 @@ Public Class ctlReportSelect
                         lstReportName.Items.Add(filename(0))
                     End If
                 Next
-                ' [More...] is added whenever there are 25 or more files, including exactly 25.
-                If Files.Length >= 25 Then
+                ' [More...] is added only when there are more than 25 files.
+                If Files.Length > 25 Then
                     lstReportName.Items.Add(MoreItem)
                 End If
             End If
