@@ -130,9 +130,11 @@ Public Class frmReportTypeSelect
                 'Pick up the Selection type and Send to the repory generator
                 Dim vRptgen As New frmReportGenerator
                 vRptgen.ReportType = ReportType
-                If vRptgen.ShowDialog() = DialogResult.OK Then
+                Try
+                    vRptgen.ShowDialog()
+                Finally
                     vRptgen.Dispose()
-                End If
+                End Try
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
