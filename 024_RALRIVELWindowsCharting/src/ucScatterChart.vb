@@ -273,7 +273,7 @@ Public Class ucScatterChart
 
             ' Restore the chart
             .Axis.X.Extent = saveXExtent
-            .TitleTop = Nothing
+            .TitleTop.Text = ""
             .TitleBottom.Text = saveFooter
             .TitleBottom.HorizontalAlign = StringAlignment.Center
             .TitleBottom.Font = New Drawing.Font("Arial", 10, FontStyle.Bold, GraphicsUnit.Point)
@@ -643,6 +643,7 @@ Public Class ucScatterChart
 
     'Align the top left of the ultrachart on the user control.
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
+        MyBase.OnResize(e)
         ' The chart fills the whole control, which overrides the designer's location and size.
         UltraChart1.Top = 0
         UltraChart1.Left = 0
