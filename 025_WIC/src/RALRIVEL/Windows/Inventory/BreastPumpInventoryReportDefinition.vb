@@ -32,7 +32,7 @@ Namespace WIC.Windows.Inventory
                 Me.ReportPath = SummaryReportName
             End If
             Me.Parameters = reportParameters
-            Me.Data = Me.Data
+            Me.Data = If(flag, detailData, summaryData)
             Me.TTXTableMapping = New BreastPumpInventoryReportMapping
         End Sub
     End Class
