@@ -241,8 +241,9 @@ Public Class frmManageOrders
 
             If .IsOrderModified Then
                 SearchOrders()
-                ' Keeps the grid on the row that was current before the edit.
-                DisplayGridData(dgOrderRequests.CurrentCell.RowNumber)
+                ' Keeps the grid on the row that was current before the edit, or the last row if
+                ' fewer rows remain.
+                DisplayGridData(Math.Min(dgOrderRequests.CurrentCell.RowNumber, Math.Max(mOrderRequestListItems.Count - 1, 0)))
             End If
 
         End With
@@ -488,6 +489,8 @@ Public Class frmManageOrders
     Private Sub btnPrintOrder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintOrder.Click
         Me.Cursor = Cursors.WaitCursor
         Dim translator As New Translator
+        Dim shownItem As OrderRequestListItem = Nothing
+        Dim gridRefreshed As Boolean = False
 
         Try
             If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Print, FeatureTypeEnum.OrderManagement) Then
@@ -516,9 +519,15 @@ Public Class frmManageOrders
                         translator.toXML(pendingOrder, OrderRequestXML)
                         ServiceInstance.InventoryServices().SaveOrderRequest(OrderRequestXML)
 
-                        ' mOrderRequestListItem still refers to the row chosen before this search,
-                        ' so the report below prints that order.
+                        ' The grid is rebound to the new results, while mOrderRequestListItem is
+                        ' kept on the order chosen before this search, so the report below prints
+                        ' that order.
+                        Dim approvedItem As OrderRequestListItem = mOrderRequestListItem
                         SearchOrders()
+                        DisplayGridData(Math.Min(dgOrderRequests.CurrentCell.RowNumber, Math.Max(mOrderRequestListItems.Count - 1, 0)))
+                        shownItem = mOrderRequestListItem
+                        gridRefreshed = True
+                        mOrderRequestListItem = approvedItem
                     End If
                 End If
                 ' Runs for every status, including a pending order whose approval was declined.
@@ -530,6 +539,9 @@ Public Class frmManageOrders
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
+            If gridRefreshed Then
+                mOrderRequestListItem = shownItem
+            End If
             Me.Cursor = Cursors.Default
         End Try
     End Sub
