@@ -972,6 +972,11 @@ Public Class frmManufacturer
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
+            ManufacturerForm.Dispose()
+            ManufacturerBrandForm.Dispose()
+            ManufacturerBrandTypeForm.Dispose()
+            ProductForm.Dispose()
+            SupplierForm.Dispose()
             Cursor = Cursors.Default
         End Try
 
@@ -1048,6 +1053,11 @@ Public Class frmManufacturer
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
+            ManufacturerForm.Dispose()
+            ManufacturerBrandForm.Dispose()
+            ManufacturerBrandTypeForm.Dispose()
+            ProductForm.Dispose()
+            SupplierForm.Dispose()
             Cursor = Cursors.Default
         End Try
 
@@ -1075,7 +1085,7 @@ Public Class frmManufacturer
                     ' After lowercasing, a service reply containing "constraint" is treated as a
                     ' refusal. The item stays in the list and a mode-specific message is shown
                     ' instead.
-                    If status.ToLower.IndexOf("constraint") > 0 Then
+                    If status.ToLower.IndexOf("constraint") >= 0 Then
                         MsgBox(mResourceManager.GetString(10489D), MsgBoxStyle.Exclamation, Me.Text)
                         Exit Sub
                     Else
@@ -1093,7 +1103,7 @@ Public Class frmManufacturer
                     "{Control Name}", mManufacturerBrand.Description), MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, Me.Text) = MsgBoxResult.Yes) Then
                     brand = ServiceInstance.InventoryServices().DeleteBrand(mManufacturerBrand.ManufacturerBrandId)
 
-                    If brand.ToLower.IndexOf("constraint") > 0 Then
+                    If brand.ToLower.IndexOf("constraint") >= 0 Then
                         MsgBox(mResourceManager.GetString(10661D), MsgBoxStyle.Exclamation, Me.Text)
                         Exit Sub
                     Else
@@ -1108,7 +1118,7 @@ Public Class frmManufacturer
                     brandType = ServiceInstance.InventoryServices().DeleteBrandType(mManufacturerBrandType.ManufacturerBrandTypeId)
 
 
-                    If brandType.ToLower.IndexOf("constraint") > 0 Then
+                    If brandType.ToLower.IndexOf("constraint") >= 0 Then
                         MsgBox(mResourceManager.GetString(10662D), MsgBoxStyle.Exclamation, Me.Text)
                         Exit Sub
                     Else
@@ -1121,7 +1131,7 @@ Public Class frmManufacturer
                 If (MsgBox(mResourceManager.GetString(10491D).Replace( _
                   "{Control Name}", mProduct.ProductName), MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, Me.Text) = MsgBoxResult.Yes) Then
                     Dim product As String = ServiceInstance.InventoryServices().DeleteProduct(mProduct.ProductId)
-                    If product.ToLower.IndexOf("constraint") > 0 Then
+                    If product.ToLower.IndexOf("constraint") >= 0 Then
                         MsgBox(mResourceManager.GetString(10498D), MsgBoxStyle.Exclamation, Me.Text)
                         Exit Sub
                     Else
@@ -1134,7 +1144,7 @@ Public Class frmManufacturer
                 If (MsgBox(mResourceManager.GetString(10491D).Replace( _
                   "{Control Name}", mSupplier.Name), MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, Me.Text) = MsgBoxResult.Yes) Then
                     Dim supplier As String = ServiceInstance.InventoryServices().DeleteSupplier(mSupplier.ExternalVendorId)
-                    If supplier.ToLower.IndexOf("constraint") > 0 Then
+                    If supplier.ToLower.IndexOf("constraint") >= 0 Then
                         MsgBox(mResourceManager.GetString(10497D), MsgBoxStyle.Exclamation, Me.Text)
                         Exit Sub
                     Else
