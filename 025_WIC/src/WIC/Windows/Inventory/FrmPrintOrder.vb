@@ -44,7 +44,7 @@ Public Class frmPrintOrder
 
             ' Checks Text rather than Value, because a cleared mask leaves only prompt spaces and
             ' no usable number.
-            If nudCopies.Text.Length = 0 Then
+            If nudCopies.Text.Trim().Length = 0 Then
 
                 rules.Add(Rule.LevelTypeEnum.Critical, _
                             resourcePackage.GetString(10041D).Replace("{Control Label}", Me.lblNoOfCopies.Text), _
