@@ -228,10 +228,9 @@ Public Class frmBreastfeedingInventoryReports
         Finally
             theParams = Nothing
             theItems = Nothing
+            ' Forms shown with ShowDialog are not disposed on close, so this is done here.
+            theFrm.Dispose()
         End Try
-
-        ' Forms shown with ShowDialog are not disposed on close, so this is done here.
-        theFrm.Dispose()
 
     End Sub
     ''' <summary>
@@ -286,8 +285,8 @@ Public Class frmBreastfeedingInventoryReports
             PrntSettings = Nothing
             theParams = Nothing
             theItems = Nothing
+            theFrm.Dispose()
         End Try
-        theFrm.Dispose()
 
     End Sub
 
