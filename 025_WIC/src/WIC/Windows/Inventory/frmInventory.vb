@@ -286,7 +286,7 @@ Public Class frmInventory
             _xmlResults = String.Empty
 
 
-            Dim frmInventoryItem As New frmInventoryItem
+            Dim frmInventoryItem As frmInventoryItem
             If Me.Inventory.IsTracked Then
 
                 frmInventoryItem = New frmInventoryItem
@@ -300,26 +300,30 @@ Public Class frmInventory
                     .BFInventoryListItem = mInventoryListItem
                 End With
 
-                If frmInventoryItem.ShowDialog() = DialogResult.OK Then
-                    mInventory.InventoryId = frmInventoryItem.InventoryId
-                    mInventory.ProductId = frmInventoryItem.ProductId
-                    mInventory.InventoryItems = frmInventoryItem.InventoryItems
+                Try
+                    If frmInventoryItem.ShowDialog() = DialogResult.OK Then
+                        mInventory.InventoryId = frmInventoryItem.InventoryId
+                        mInventory.ProductId = frmInventoryItem.ProductId
+                        mInventory.InventoryItems = frmInventoryItem.InventoryItems
 
-                    'Retrieve count from Inventory Items
-                    With mInventory
-                        ' Adds the item count to the quantity already read from the text box. For
-                        ' example, 5 typed and 3 items returned gives 8.
-                        .QuantityinStock += mInventory.InventoryItems.Count
+                        'Retrieve count from Inventory Items
+                        With mInventory
+                            ' Takes the quantity from the item count, replacing the quantity read
+                            ' from the text box.
+                            .QuantityinStock = mInventory.InventoryItems.Count
 
-                        mInventory.InventoryItems.Compact()
-                    End With
+                            mInventory.InventoryItems.Compact()
+                        End With
 
-                Else
-                    ' On cancel, show how many items were entered, or blank when none. Exit Sub
-                    ' leaves the dialog open and nothing is saved.
-                    Me.txtQuantity.Text = IIf(frmInventoryItem.InventoryItems.Count = 0, String.Empty, frmInventoryItem.InventoryItems.Count)
-                    Exit Sub
-                End If
+                    Else
+                        ' On cancel, show how many items were entered, or blank when none. Exit Sub
+                        ' leaves the dialog open and nothing is saved.
+                        Me.txtQuantity.Text = IIf(frmInventoryItem.InventoryItems.Count = 0, String.Empty, frmInventoryItem.InventoryItems.Count)
+                        Exit Sub
+                    End If
+                Finally
+                    frmInventoryItem.Dispose()
+                End Try
 
             End If
 
@@ -342,7 +346,7 @@ Public Class frmInventory
 
                 dataTranslator.toXML(mInventory, _xmlResults)
                 _xmlResults = ServiceInstance.InventoryServices.SaveInventory(_xmlResults)
-                If _xmlResults.IndexOf(DuplicateErrorMessage) > 0 Then
+                If _xmlResults.IndexOf(DuplicateErrorMessage) >= 0 Then
                     MsgBox(mResourceManager.GetString(10542), MsgBoxStyle.Information, Me.Text)
                 Else
                     dataTranslator = New DRALENIA.BPDS.DataAccess.Translator()
