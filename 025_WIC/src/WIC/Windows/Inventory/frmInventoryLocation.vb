@@ -368,6 +368,10 @@ Namespace WIC.Windows.Inventory
         Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
             Me.Cursor = Cursors.WaitCursor
             Dim translate As New DRALENIA.BPDS.DataAccess.Translator
+            Dim originalLocationId As Integer
+            Dim originalName As String = Nothing
+            Dim originalIsClinic As Boolean
+            Dim restoreOnFailure As Boolean = False
 
             Try
                 ' Throws FormVerificationException to stop the save. DialogResult stays unset, so
@@ -376,6 +380,11 @@ Namespace WIC.Windows.Inventory
 
                 If mFormMode = FormModeTypeEnum.Add Then
                     mInventoryLocation = New WIC.Inventory.InventoryLocation
+                ElseIf mFormMode = FormModeTypeEnum.Edit Then
+                    originalLocationId = mInventoryLocation.LocationId
+                    originalName = mInventoryLocation.Name
+                    originalIsClinic = mInventoryLocation.LocationIsClinic
+                    restoreOnFailure = True
                 End If
                 If chkClinicLocation.Checked Then
                     ' A clinic location is stored by its location-list id with an empty name. A
@@ -401,6 +410,11 @@ Namespace WIC.Windows.Inventory
 
                 Me.DialogResult = DialogResult.OK
             Catch ex As Exception
+                If restoreOnFailure Then
+                    mInventoryLocation.LocationId = originalLocationId
+                    mInventoryLocation.Name = originalName
+                    mInventoryLocation.LocationIsClinic = originalIsClinic
+                End If
                 HandleException(ex, Me.Text)
             Finally
                 translate = Nothing
