@@ -122,6 +122,11 @@ Partial Public Class frmManageConsignedBreastpumps
             cboProduct.DataSource = Nothing
             cboProduct.Items.Clear()
 
+            'clear the old search results
+            dgConsignedBreastpumps.DataSource = Nothing
+            dgConsignedBreastpumps.Refresh()
+            DisableControls()
+
             'get response from service agent
             Dim response As String = WIC.ServiceAgents.ServiceInstance.InventoryServices.GetConsignedBreastpumpItems(clinicID)
 
@@ -252,7 +257,7 @@ Partial Public Class frmManageConsignedBreastpumps
             'check the security, need to have update permission
             If WIC.Shared.Security.ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, WIC.Security.FeatureTypeEnum.ViewInventory) Then
 
-                Dim selectedBreastPump As New frmLoanBreastpumpLocation()
+                Using selectedBreastPump As New frmLoanBreastpumpLocation()
 
                 'save the clinic and consigned product seleced in the SelectBreastpumpLoanLocation screen
                 Dim selectedItem As String = String.Empty
@@ -311,6 +316,7 @@ Partial Public Class frmManageConsignedBreastpumps
                     DisableControls()
 
                 End If
+                End Using
 
 
             Else
@@ -337,7 +343,7 @@ Partial Public Class frmManageConsignedBreastpumps
             'check the security, need to have update permission
             If WIC.Shared.Security.ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, WIC.Security.FeatureTypeEnum.ViewInventory) Then
 
-                Dim returnLocation As New frmConfirmBreastpumpReturnedLocation()
+                Using returnLocation As New frmConfirmBreastpumpReturnedLocation()
 
                 Dim selectedItem As String = String.Empty
 
@@ -390,6 +396,7 @@ Partial Public Class frmManageConsignedBreastpumps
                     DisableControls()
 
                 End If
+                End Using
 
             Else
                 'MessageBox to display that the user does not have permission to add/update
@@ -410,7 +417,7 @@ Partial Public Class frmManageConsignedBreastpumps
             'check the security, need to have update permission
             If WIC.Shared.Security.ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Update, WIC.Security.FeatureTypeEnum.ViewInventory) Then
 
-                Dim confirmRetire As New frmConfirmRetireInventory()
+                Using confirmRetire As New frmConfirmRetireInventory()
 
                 Dim selectedItem As String = String.Empty
 
@@ -458,6 +465,7 @@ Partial Public Class frmManageConsignedBreastpumps
 
                     DisableControls()
                 End If
+                End Using
             Else
                 'MessageBox to display that the user does not have permission to add/update
                 MsgBox(mResourceManager.GetString(5001D).Replace("#MSG#", mResourceManager.GetString(5115D)), MsgBoxStyle.Exclamation, InitialWindowTitle)
