@@ -140,6 +140,7 @@ Public Class frmManagePackageConfiguration
                 Next
                 ' Keeps the grid from showing a blank row for a new entry.
                 mDataTable.DefaultView.AllowNew = False
+                mDataTable.DefaultView.Sort = String.Empty
                 ' A fresh BindingContext drops the row position left from the previous binding.
                 dgManagePackaging.BindingContext = New BindingContext
                 dgManagePackaging.DataSource = mDataTable.DefaultView
@@ -193,6 +194,8 @@ Public Class frmManagePackageConfiguration
                 ' Display names are resolved before the first bind, because BindGrid sorts on
                 ' them.
                 PopulatePotentialDuplicatesGrid()
+                BindGrid(mRowIndex)
+            Else
                 BindGrid(mRowIndex)
             End If
 
@@ -290,7 +293,7 @@ Public Class frmManagePackageConfiguration
                     mRowIndex = CInt(IIf(mRowIndex > 0, mRowIndex - 1, 0))
                     Call BindGrid(mRowIndex)
                     If mOrderPackagingItems.Count <> 0 Then
-                        dgManagePackaging.Select(0)
+                        dgManagePackaging.Select(mRowIndex)
                     End If
                 End If
             End If
@@ -307,9 +310,9 @@ Public Class frmManagePackageConfiguration
     End Sub
 
     Private Sub dgManagePackaging_SelectionChanged() Handles dgManagePackaging.SelectionChanged
-        ' Grid row N maps to item N only because BindGrid adds rows in the order of the sorted
-        ' collection. Edit and Delete act on the item picked here.
-        mRowIndex = dgManagePackaging.CurrentCell.RowNumber
+        ' BindGrid adds table rows in the order of the sorted collection, so the table row index
+        ' of the selected view row is the item index. Edit and Delete act on the item picked here.
+        mRowIndex = mDataTable.Rows.IndexOf(mDataTable.DefaultView.Item(dgManagePackaging.CurrentCell.RowNumber).Row)
         mOrderPackagingItem = mOrderPackagingItems.Item(mRowIndex)
     End Sub
 #End Region
