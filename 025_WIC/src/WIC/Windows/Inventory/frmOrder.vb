@@ -712,10 +712,16 @@ Namespace WIC.Windows.Inventory
 
                             xml = String.Empty
                             Translator.toXML(mOrderRequest, xml)
+                            Try
+                                xml = ServiceInstance.InventoryServices.SaveOrderRequest(xml)
+                            Catch
+                                mOrderRequest.StatusCode = PendingOrderCode
+                                Throw
+                            End Try
                             ' The list is emptied before the service reply is read into the same
                             ' object, so afterwards it holds the items the reply supplies.
                             mOrderRequest.OrderItems = New OrderItems
-                            Translator.fromXML(ServiceInstance.InventoryServices.SaveOrderRequest(xml), mOrderRequest)
+                            Translator.fromXML(xml, mOrderRequest)
 
                             Me.DisplayGridData((dgOrderItems.CurrentRowIndex))
                         End If
@@ -791,25 +797,29 @@ Namespace WIC.Windows.Inventory
 
                 ' The description comes from the grid row, and the item from mOrderItem, which
                 ' SelectionChanged keeps on the same row.
-                Dim markItemReceived As New frmMarkItemRecieved
+                If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Modify, FeatureTypeEnum.OrderItem) Then
+                    Dim markItemReceived As New frmMarkItemRecieved
 
-                With markItemReceived
-                    .ProductDescription = CType(mDataTable.Rows.Item(dgOrderItems.CurrentRowIndex).Item(ItemColumnName), String)
-                    .OrderItem = mOrderItem
+                    With markItemReceived
+                        .ProductDescription = CType(mDataTable.Rows.Item(dgOrderItems.CurrentRowIndex).Item(ItemColumnName), String)
+                        .OrderItem = mOrderItem
 
-                    If markItemReceived.ShowDialog = DialogResult.OK Then
-                        ' When nothing remains to receive, further receipts and cancelling are
-                        ' blocked for the rest of this session.
-                        If .IsZeroBalance Then
+                        If markItemReceived.ShowDialog = DialogResult.OK Then
+                            ' When nothing remains to receive, further receipts and cancelling are
+                            ' blocked for the rest of this session.
+                            If .IsZeroBalance Then
+                                mIsOrderModified = True
+                                btnCancelOrder.Enabled = False
+                                btnReceiveAllItems.Enabled = False
+                                btnReceiveItem.Enabled = False
+                            End If
+
                             mIsOrderModified = True
-                            btnCancelOrder.Enabled = False
-                            btnReceiveAllItems.Enabled = False
-                            btnReceiveItem.Enabled = False
                         End If
-                    End If
-                End With
-
-                mIsOrderModified = True
+                    End With
+                Else
+                    MsgBox(mResourceManager.GetString(5001D).Replace("#MSG#", "receive Order Items."), MsgBoxStyle.OkOnly, Me.Text)
+                End If
 
             Catch Exception As Exception
                 HandleException(Exception, Me.Text)
@@ -850,21 +860,25 @@ Namespace WIC.Windows.Inventory
             Me.Cursor = Cursors.WaitCursor
 
             Try
-                Dim MarkAllItemsReceivedForm As New frmMarkAllItemsReceived
+                If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Modify, FeatureTypeEnum.OrderItem) Then
+                    Dim MarkAllItemsReceivedForm As New frmMarkAllItemsReceived
 
-                With MarkAllItemsReceivedForm
-                    If .ShowDialog = DialogResult.OK Then
+                    With MarkAllItemsReceivedForm
+                        If .ShowDialog = DialogResult.OK Then
 
-                        ' The whole order is marked received on the service by id, using the date
-                        ' and fund choice from the dialog. The local item list is not reloaded.
-                        ServiceInstance.InventoryServices.MarkFullItemReceived(mOrderRequestId, .DateReceived, .UseFoodFunds)
+                            ' The whole order is marked received on the service by id, using the date
+                            ' and fund choice from the dialog. The local item list is not reloaded.
+                            ServiceInstance.InventoryServices.MarkFullItemReceived(mOrderRequestId, .DateReceived, .UseFoodFunds)
 
-                        mIsOrderModified = True
-                        btnCancelOrder.Enabled = False
-                        btnReceiveAllItems.Enabled = False
-                        btnReceiveItem.Enabled = False
-                    End If
-                End With
+                            mIsOrderModified = True
+                            btnCancelOrder.Enabled = False
+                            btnReceiveAllItems.Enabled = False
+                            btnReceiveItem.Enabled = False
+                        End If
+                    End With
+                Else
+                    MsgBox(mResourceManager.GetString(5001D).Replace("#MSG#", "receive Order Items."), MsgBoxStyle.OkOnly, Me.Text)
+                End If
             Catch Exception As Exception
                 HandleException(Exception, Me.Text)
             Finally
@@ -879,31 +893,46 @@ Namespace WIC.Windows.Inventory
             Dim xml As String
 
             Try
-                Dim CancelOrderForm As New frmCancelOrder
+                If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Modify, FeatureTypeEnum.OrderItem) Then
+                    Dim CancelOrderForm As New frmCancelOrder
+                    Dim originalXml As String = String.Empty
+                    Translator.toXML(mOrderRequest, originalXml)
 
-                ' The dialog gets the current order, and the order it returns replaces the local
-                ' one.
-                CancelOrderForm.OrderRequest = mOrderRequest
-                If CancelOrderForm.ShowDialog = DialogResult.OK Then
-                    mOrderRequest = CancelOrderForm.OrderRequest
+                    ' The dialog gets the current order, and the order it returns replaces the local
+                    ' one.
+                    CancelOrderForm.OrderRequest = mOrderRequest
+                    If CancelOrderForm.ShowDialog = DialogResult.OK Then
+                        mOrderRequest = CancelOrderForm.OrderRequest
 
-                    ' Every item is marked cancelled with today's date before the order is saved.
-                    For Each orderItem In mOrderRequest.OrderItems
-                        orderItem.StatusCode = OrderItemStatusTypeEnum.Cancelled
-                        orderItem.StatusDate = Today.Date
-                    Next
+                        ' Every item is marked cancelled with today's date before the order is saved.
+                        For Each orderItem In mOrderRequest.OrderItems
+                            orderItem.StatusCode = OrderItemStatusTypeEnum.Cancelled
+                            orderItem.StatusDate = Today.Date
+                        Next
 
-                    xml = String.Empty
-                    Translator.toXML(CancelOrderForm.OrderRequest, xml)
-                    ' The list is emptied before the service reply is read in, so the items
-                    ' afterwards are those from the saved order.
-                    mOrderRequest.OrderItems = New OrderItems
-                    Translator = New DRALENIA.BPDS.DataAccess.Translator
-                    Translator.fromXML(ServiceInstance.InventoryServices.SaveOrderRequest(xml), mOrderRequest)
+                        xml = String.Empty
+                        Translator.toXML(CancelOrderForm.OrderRequest, xml)
+                        Try
+                            xml = ServiceInstance.InventoryServices.SaveOrderRequest(xml)
+                        Catch
+                            Translator = New DRALENIA.BPDS.DataAccess.Translator
+                            mOrderRequest = New OrderRequest
+                            Translator.fromXML(originalXml, mOrderRequest)
+                            mOrderItem = mOrderRequest.OrderItems(dgOrderItems.CurrentCell.RowNumber)
+                            Throw
+                        End Try
+                        ' The list is emptied before the service reply is read in, so the items
+                        ' afterwards are those from the saved order.
+                        mOrderRequest.OrderItems = New OrderItems
+                        Translator = New DRALENIA.BPDS.DataAccess.Translator
+                        Translator.fromXML(xml, mOrderRequest)
 
-                    mIsOrderModified = True
-                    ' The form closes after a successful cancel.
-                    DialogResult = DialogResult.Cancel
+                        mIsOrderModified = True
+                        ' The form closes after a successful cancel.
+                        DialogResult = DialogResult.Cancel
+                    End If
+                Else
+                    MsgBox(mResourceManager.GetString(5001D).Replace("#MSG#", "cancel Orders."), MsgBoxStyle.OkOnly, Me.Text)
                 End If
 
             Catch Exception As Exception
