@@ -631,6 +631,7 @@ Public Class frmOrderItem
 
         Finally
 
+            product.Dispose()
             Me.Cursor = Cursors.Default
 
         End Try
@@ -705,6 +706,7 @@ Public Class frmOrderItem
 
         Finally
 
+            packaging.Dispose()
             Me.Cursor = Cursors.Default
 
         End Try
