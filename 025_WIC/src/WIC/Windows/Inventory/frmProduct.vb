@@ -372,7 +372,7 @@ Partial Public Class frmProduct
                 ' The food branch checks the sub-class by index, because a bound list with nothing
                 ' selected still has a SelectedIndex of -1.
                 If cboSubClass.SelectedIndex = -1 Then
-                    oRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Failure, resourceMgr.GetString(10122D).Replace("{Control Label}", lblSubClassType.Text), "", CType(cboSubClassType.Tag, String))
+                    oRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Failure, resourceMgr.GetString(10122D).Replace("{Control Label}", lblSubClass.Text), "", CType(cboSubClass.Tag, String))
                 End If
                 If cboWicUom.SelectedIndex = -1 Then
                     oRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Failure, resourceMgr.GetString(10122D).Replace("{Control Label}", lblWicUom.Text), "", CType(cboWicUom.Tag, String))
@@ -549,6 +549,7 @@ Partial Public Class frmProduct
             HandleException(ex, Me.Text)
         Finally
             Me.Cursor = Cursors.Default
+            oAddManufacturerForm.Dispose()
         End Try
     End Sub
 
@@ -586,6 +587,7 @@ Partial Public Class frmProduct
             HandleException(ex, Me.Text)
         Finally
             Me.Cursor = Cursors.Default
+            oFActTypes.Dispose()
         End Try
     End Sub
 
@@ -613,6 +615,7 @@ Partial Public Class frmProduct
             HandleException(ex, Me.Text)
         Finally
             Me.Cursor = Cursors.Default
+            oFactType.Dispose()
         End Try
     End Sub
 
@@ -646,7 +649,7 @@ Partial Public Class frmProduct
             cboSubClassType.SelectedIndex = -1
             lblSubClassUse.Enabled = True
             cboSubClassUse.Enabled = True
-            cboSubClassType.SelectedIndex = -1
+            cboSubClassUse.SelectedIndex = -1
             'enable or disable WicUom & WicPkgUnit
             lblWicUom.Enabled = False
             cboWicUom.Enabled = False
@@ -661,7 +664,7 @@ Partial Public Class frmProduct
             cboSubClassType.SelectedIndex = -1
             lblSubClassUse.Enabled = False
             cboSubClassUse.Enabled = False
-            cboSubClassType.SelectedIndex = -1
+            cboSubClassUse.SelectedIndex = -1
             'enable or disable WicUom & WicPkgUnit
             lblWicUom.Enabled = True
             cboWicUom.Enabled = True
@@ -681,11 +684,11 @@ Partial Public Class frmProduct
     End Sub
 
     ''' <summary>
-    ''' Only typed digits and '.' are accepted, and the number of '.' characters is not limited.
+    ''' Only typed digits, '.' and Backspace are accepted, and the number of '.' characters is not limited.
     ''' MaxLength 6 caps the text, e.g. "9999.9".
     ''' </summary>
     Private Sub txtWicPkgUnits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWicPkgUnits.KeyPress
-        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = ".") Then
+        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = ".") And Not (e.KeyChar = ControlChars.Back) Then
             e.Handled = True
         End If
     End Sub
