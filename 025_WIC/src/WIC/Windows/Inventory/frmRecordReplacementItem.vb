@@ -350,7 +350,9 @@ goodexit:
                         rtnXML = ServiceAgents.ServiceInstance.InventoryServices().DoesInventoryItemExists(wInventoryID, Me.txtSerialNumber.Text.Trim)
 
                         wTranslator = New DRALENIA.BPDS.DataAccess.Translator
-                        wTranslator.fromXML(rtnXML, CType(isExists, Object))
+                        Dim wExistsResult As Object = isExists
+                        wTranslator.fromXML(rtnXML, wExistsResult)
+                        isExists = CBool(wExistsResult)
 
                         If isExists Then
                             mBrokenRules.Add(Rule.LevelTypeEnum.Common, "This serial number is already in inventory.", , CStr(Me.txtSerialNumber.Tag))
