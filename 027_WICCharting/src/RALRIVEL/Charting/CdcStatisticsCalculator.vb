@@ -262,7 +262,7 @@ Public Class CdcStatisticsCalculator
         ' Any out-of-range age or weight skips the lookup, so the table is loaded only when it is
         ' needed.
         If ageInMonths >= MinAgeInMonths And ageInMonths <= MaxAgeInMonths And _
-           weightInKgs >= MinWeight And weightInKgs <= MaxWeight Then
+           weightInKgs > MinWeight And weightInKgs <= MaxWeight Then
             GetWtAgeData(genderType)
             GetProperValuesBasedOnAge(mWtAges, ageInMonths, L, M, S)
             retVal = CalcZandC(CSng(weightInKgs), L, M, S, zScore, percentage)
@@ -315,10 +315,10 @@ Public Class CdcStatisticsCalculator
         Dim M As Single
         Dim S As Single
 
-        ' Height-for-age accepts 24 to 240 months and 77 to 121.5 cm. The height arrives as
+        ' Height-for-age accepts 24 to 240 months and any positive height. The height arrives as
         ' Single, so the comparisons are made at single precision.
         If ageInMonths >= MinAgeStanding And ageInMonths <= MaxAgeStanding And _
-           heightInCm >= MinHeightStanding And heightInCm <= MaxHeightStanding Then
+           heightInCm > 0 Then
             GetHtAgeData(genderType)
             GetProperValuesBasedOnAge(mHtAges, ageInMonths, L, M, S)
             retVal = CalcZandC(heightInCm, L, M, S, zScore, percentage)
@@ -477,8 +477,7 @@ Public Class CdcStatisticsCalculator
         'Retrieve WtAge data if needed
         If mWtAges Is Nothing OrElse mWtAgesGender <> genderType Then
             Try
-                mWtAges = New WtAges()
-                mWtAgesGender = genderType
+                Dim loadedWtAges As WtAges = New WtAges()
 
                 Dim filter As Filters = New Filters()
                 Dim fieldMappings As FieldMappings = Mapping.WtAgeMapping.GetMappings()
@@ -492,9 +491,12 @@ Public Class CdcStatisticsCalculator
 
                 mLocRefData.GetData(LocalReferenceData.TableEnum.WtAge, _
                                         fieldMappings, _
-                                        mWtAges, _
+                                        loadedWtAges, _
                                         filter, _
                                         False)
+
+                mWtAges = loadedWtAges
+                mWtAgesGender = genderType
 
             Catch ex As Net.WebException
 
