@@ -14,8 +14,8 @@ Imports WIC.LocalCache
 
 ''' <summary>
 ''' Works out LMS z-scores and percentiles for weight-for-age, length-for-age and
-''' weight-for-length. Each reference table is loaded on first use and then held for the life of
-''' this instance.
+''' weight-for-length. Each reference table is loaded on first use for a sex and then held until
+''' another sex is asked for.
 ''' </summary>
 Public Class WhoStatisticsCalculator
 
@@ -89,6 +89,9 @@ Public Class WhoStatisticsCalculator
     Private mWHOWtAges As WHOWtAges                                     'Kg
     Private mWHOWtLengths As WHOWtLengths                               'Lengths in Cms
     Private mWHOLgthAges As WHOLgthAges
+    Private mWHOWtAgesSex As GenderTypeEnum
+    Private mWHOWtLengthsSex As GenderTypeEnum
+    Private mWHOLgthAgesSex As GenderTypeEnum
 
 #End Region
 
@@ -260,9 +263,9 @@ Public Class WhoStatisticsCalculator
         Dim filterList As Filters
         Dim mappings As FieldMappings
 
-        ' The table is loaded only while the field is Nothing; later calls reuse the rows
-        ' already held.
-        If (mWHOWtAges Is Nothing) Then
+        ' The table is loaded while the field is Nothing or holds another sex; later calls
+        ' for the same sex reuse the rows already held.
+        If (mWHOWtAges Is Nothing) OrElse (mWHOWtAgesSex <> genderType) Then
             Try
                 mWHOWtAges = New WHOWtAges()
                 filterList = New Filters
@@ -275,8 +278,10 @@ Public Class WhoStatisticsCalculator
 
 
                 mLocRefData.GetData(LocalReferenceData.TableEnum.WHOWtAge, mappings, mWHOWtAges, filterList, False)
+                mWHOWtAgesSex = genderType
 
             Catch ex As Exception
+                mWHOWtAges = Nothing
                 Throw New Exception("Unable to load WHOWtAge data: " & ex.Message)
             End Try
 
@@ -287,7 +292,7 @@ Public Class WhoStatisticsCalculator
         Dim filterList As Filters
         Dim mappings As FieldMappings
 
-        If (mWHOWtLengths Is Nothing) Then
+        If (mWHOWtLengths Is Nothing) OrElse (mWHOWtLengthsSex <> genderType) Then
             Try
                 mWHOWtLengths = New WHOWtLengths()
                 filterList = New Filters
@@ -299,6 +304,7 @@ Public Class WhoStatisticsCalculator
 
 
                 mLocRefData.GetData(LocalReferenceData.TableEnum.WHOWtLength, mappings, mWHOWtLengths, filterList, False)
+                mWHOWtLengthsSex = genderType
 
             Catch ex As Exception
                 Throw New Exception("Unable to load WHOWtLength data: " & ex.Message)
@@ -311,7 +317,7 @@ Public Class WhoStatisticsCalculator
         Dim filterList As Filters
         Dim mappings As FieldMappings
 
-        If (mWHOLgthAges Is Nothing) Then
+        If (mWHOLgthAges Is Nothing) OrElse (mWHOLgthAgesSex <> genderType) Then
             Try
                 mWHOLgthAges = New WHOLgthAges()
                 filterList = New Filters
@@ -321,6 +327,7 @@ Public Class WhoStatisticsCalculator
 
 
                 mLocRefData.GetData(LocalReferenceData.TableEnum.WHOLgthAge, mappings, mWHOLgthAges, filterList, False)
+                mWHOLgthAgesSex = genderType
 
             Catch ex As Exception
                 Throw New Exception("Unable to load WHOLgthAge data: " & ex.Message)
