@@ -218,8 +218,8 @@ Partial Public Class frmCaptureSignature
 
                     scrTemp.ScreenType = WIC.Windows.Common.Screen.ScreenTypeEnum.Text
 
-                    ' Screens after the first allow only backward navigation; the first allows
-                    ' only forward navigation.
+                    ' Screens after the first show Previous and Next (BackwardNavigation is the
+                    ' Prev/Next style); the first shows Next only.
                     scrTemp.NavigationStyle = WIC.Windows.Common.Screen.NavigationStyleTypeEnum.BackwardNavigation
 
                 End If
@@ -302,6 +302,8 @@ Partial Public Class frmCaptureSignature
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, FormTitle)
+
+            btnCaptureSignature.Enabled = True
 
         Finally
 
