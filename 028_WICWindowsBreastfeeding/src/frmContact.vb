@@ -243,16 +243,18 @@ Partial Public Class frmContact
             filters.Add(New Filter("UserProfileId", _
                                   OperatorType.Equal, cboWIC.SelectedValue), ComparerType.And)
             Dim staff As StaffMembers = mStaffMembers.Search(filters)
-            ' The staff name is split on single spaces and needs at least two parts. "F M. L"
-            ' gives FirstName F, MI M and LastName L; a two-part name sets neither MI nor
-            ' LastName.
+            ' The staff name is split on single spaces. "F M. L" gives FirstName F, MI M and
+            ' LastName L; "F L" gives FirstName F and LastName L; a one-part name sets only
+            ' FirstName.
             Dim nameString() As String = staff(0).Name.Trim.Split(" ")
 
             counselor.FirstName = nameString(0)
-            If nameString(1) <> String.Empty And nameString(1).IndexOf(".") <> -1 Then
+            If nameString.Length > 1 AndAlso nameString(1) <> String.Empty AndAlso nameString(1).IndexOf(".") <> -1 Then
                 ' Removing the character at index 1 drops the period, so "M." becomes "M".
                 nameString(1) = nameString(1).Remove(1, 1)
                 counselor.MI = nameString(1)
+            ElseIf nameString.Length = 2 Then
+                counselor.LastName = nameString(1)
             End If
             If nameString.Length = 3 Then
                 counselor.LastName = nameString(2)
