@@ -157,19 +157,20 @@ Partial Public Class frmContactHistory
     Private Sub AddCounselor()
 
         Try
-            Dim frmEditContacts As frmContact = New frmContact
-            frmEditContacts.BFCounselorContactListitem = New BFCounselorContactListItem
-            frmEditContacts.BFCounselorContactListitem.StateWicId = mStateWicId
-            frmEditContacts.IsEdit() = False
-            If (frmEditContacts.ShowDialog() = DialogResult.OK) Then
-                ' The new item is appended unsorted; Initialize sorts the list by contact date
-                ' before building the tree.
-                CType(mBFCounselorContactListItems, System.Collections.ArrayList).Add(frmEditContacts.BFCounselorContactListitem)
-                Me.Initialize()
-            Else
-                ' Reselecting the root on cancel resets Edit to disabled.
-                Me.tvContacts.SelectedNode = tvContacts.Nodes(0)
-            End If
+            Using frmEditContacts As frmContact = New frmContact
+                frmEditContacts.BFCounselorContactListitem = New BFCounselorContactListItem
+                frmEditContacts.BFCounselorContactListitem.StateWicId = mStateWicId
+                frmEditContacts.IsEdit() = False
+                If (frmEditContacts.ShowDialog() = DialogResult.OK) Then
+                    ' The new item is appended unsorted; Initialize sorts the list by contact date
+                    ' before building the tree.
+                    CType(mBFCounselorContactListItems, System.Collections.ArrayList).Add(frmEditContacts.BFCounselorContactListitem)
+                    Me.Initialize()
+                Else
+                    ' Reselecting the root on cancel resets Edit to disabled.
+                    Me.tvContacts.SelectedNode = tvContacts.Nodes(0)
+                End If
+            End Using
 
         Catch ex As Exception
             ' The error is passed up to the click handler, which reports it.
@@ -210,6 +211,8 @@ Partial Public Class frmContactHistory
 
         Catch ex As Exception
             Throw (ex)
+        Finally
+            If Not frmEditContacts Is Nothing Then frmEditContacts.Dispose()
         End Try
     End Sub
     Private Sub frmContactHistory_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
