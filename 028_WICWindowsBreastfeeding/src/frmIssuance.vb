@@ -80,6 +80,7 @@ Public Class frmIssuance
                 ' during Load.
                 Me.Close()
             End If
+            frmSelectCounselor.Dispose()
         End If
     End Sub
 
@@ -202,8 +203,9 @@ Public Class frmIssuance
                         btnDeleteItem.Enabled = True
                     End If
 
-                    frmItem.Dispose()
                 End If
+
+                frmItem.Dispose()
             Else
                 ' Resource 5001 is a template whose #MSG# placeholder is replaced by the
                 ' action-specific text.
@@ -292,10 +294,13 @@ Public Class frmIssuance
                     mInventoryIssuedESignId = frm.ESignatureId
                     frm.Dispose()
                 Else
+                    frm.Dispose()
                     Dim voidItems As String = "A signature is required for the following items: "
                     Dim item As InventoryIssuedListItem
                     For Each item In mInventoryIssuedListItems
-                        voidItems += item.ProductName + ", "
+                        If item.IsTracked Then
+                            voidItems += item.ProductName + ", "
+                        End If
                     Next
                     'remove the trailing comma and space
                     voidItems = voidItems.Substring(0, voidItems.Length - 2)
