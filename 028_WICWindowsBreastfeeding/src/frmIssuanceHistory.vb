@@ -366,6 +366,8 @@ Public Class frmIssuanceHistory
                 ' With no rows there is nothing to return.
                 btnReturnPump.Enabled = False
                 MsgBox(mResourceManager.GetString(ResourceId.NoItemsExist), MsgBoxStyle.Information, Me.Text)
+            Else
+                EnableOrDisableReturnPump()
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
@@ -409,6 +411,7 @@ Public Class frmIssuanceHistory
             If IssueForm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 LoadGrid()
             End If
+            IssueForm.Dispose()
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
@@ -432,8 +435,8 @@ Public Class frmIssuanceHistory
                     ' whole list from the service.
                     mInventoryIssuedListItems.Item(Selection) = returnItemForm.InventoryIssuedListItem
                     LoadGrid()
-                    returnItemForm.Dispose()
                 End If
+                returnItemForm.Dispose()
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
