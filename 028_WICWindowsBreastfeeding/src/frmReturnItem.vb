@@ -138,10 +138,11 @@ Partial Public Class frmReturnItem
 
             InventoryIssuedListItem.ReturnedDate = CType(uccReturnedDate.Value, Date)
 
+            InventoryIssuedListItem.ReturnReasonCode = Me.cboReturnReason.SelectedValue
+            InventoryIssuedListItem.Notes = Me.rtbReasonReturned.Text
+
             If chkRetnItmToMfr.Checked Then
                 InventoryIssuedListItem.DateReturnedToManufacturer = CType(uccDateRtnToMfr.Value, Date)
-                InventoryIssuedListItem.ReturnReasonCode = Me.cboReturnReason.SelectedValue
-                InventoryIssuedListItem.Notes = Me.rtbReasonReturned.Text
             End If
 
             ServiceAgents.Instance.InventoryServicesAgent.ReturnItem(InventoryIssuedListItem, chkRetnItmToMfr.Checked)
