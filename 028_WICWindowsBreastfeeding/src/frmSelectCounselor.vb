@@ -47,6 +47,9 @@ Public Class frmSelectCounselor
     Private Sub Initialize()
         Me.Text = FormTitle
         mBFCounselors = ServiceAgents.Instance.BreastfeedingServicesAgent.GetBFCounselors
+        If mBFCounselors Is Nothing Then
+            mBFCounselors = New BFCounselors
+        End If
         Dim counselor As BFCounselor
         If Not mBFCounselors Is Nothing Then
             Dim enumerator As IEnumerator
@@ -186,7 +189,7 @@ Public Class frmSelectCounselor
 
     Private Sub btnAddCounselor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddCounselor.Click
         Try
-            Dim frmOtherStaff As New frmCounselor
+            Using frmOtherStaff As New frmCounselor
             If frmOtherStaff.ShowDialog = DialogResult.OK Then
                 mBFCounselors.Add(frmOtherStaff.BFCounselor)
                 ' Unbinds before the name rebuild and reload, so the combo is rebound to a fresh
@@ -208,6 +211,7 @@ Public Class frmSelectCounselor
                 cboOtherStaff.SelectedValue = frmOtherStaff.BFCounselor.BFCounselorId
                 frmOtherStaff.Dispose()
             End If
+            End Using
         Catch ex As Exception
             HandleException(ex, Me.Text)
         End Try
