@@ -133,9 +133,9 @@ Friend Class ApiHelper
     ByVal nSize As Integer, ByVal Arguments As IntPtr) As Integer
   End Function
 
-  Friend Declare Sub FreeSid Lib "advapi32.dll" (ByRef pSid As IntPtr)
+  Friend Declare Sub FreeSid Lib "advapi32.dll" (ByVal pSid As IntPtr)
 
-  Friend Declare Function GetLengthSid Lib "advapi32.dll" (ByRef pSid As IntPtr) _
+  Friend Declare Function GetLengthSid Lib "advapi32.dll" (ByVal pSid As IntPtr) _
       As Integer
 
   Friend Declare Function GetSidIdentifierAuthority Lib "advapi32.dll" _
