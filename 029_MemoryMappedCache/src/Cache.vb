@@ -109,7 +109,9 @@ Public NotInheritable Class Cache
 
       Else
         ' Add the file object to the cache.
-        m_objCache.Item(lcMutexName) = lcHandle
+        SyncLock m_objCache.SyncRoot
+          m_objCache.Item(lcMutexName) = lcHandle
+        End SyncLock
       End If
 
       lcViewPointer = ApiHelper.MapViewOfFile(lcHandle, Win32FileMapAccess.FILE_MAP_ALL_ACCESS, _
@@ -131,7 +133,7 @@ Public NotInheritable Class Cache
 
         If lnBytesRead > 0 Then
 
-          lcPointer = New IntPtr(lcViewPointer.ToInt32() + lnOffset)
+          lcPointer = New IntPtr(lcViewPointer.ToInt64() + lnOffset)
           Marshal.Copy(lcBuffer, 0, lcPointer, lnBytesRead)
           lnOffset += lnBytesRead
 
@@ -244,7 +246,7 @@ Public NotInheritable Class Cache
             End If
 
             ReDim lcBuffer(lnValue)
-            lcSourcePointer = New IntPtr(lcPointer.ToInt32() + 4)
+            lcSourcePointer = New IntPtr(lcPointer.ToInt64() + 4)
             Marshal.Copy(lcSourcePointer, lcBuffer, 0, lnValue)
             lcDataStream = New MemoryStream(lcBuffer)
             lcDataStream.Seek(0, SeekOrigin.Begin)
@@ -275,6 +277,7 @@ Public NotInheritable Class Cache
 
   Public Sub Dispose() Implements IDisposable.Dispose
 
+    Dispose(True)
     GC.SuppressFinalize(Me)
 
   End Sub
@@ -333,7 +336,9 @@ Public NotInheritable Class Cache
         lcHandle = CType(m_objCache.Item(lcMutexName), Integer)
         lcHandlePtr = New IntPtr(lcHandle)
         ApiHelper.CloseHandle(lcHandlePtr)
-        m_objCache.Remove(lcMutexName)
+        SyncLock m_objCache.SyncRoot
+          m_objCache.Remove(lcMutexName)
+        End SyncLock
 
       End If
 
