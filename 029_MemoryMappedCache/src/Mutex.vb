@@ -58,6 +58,8 @@ Friend NotInheritable Class Mutex
 
     ' Create the mutex.
 
+    If mMutex <> 0 Then Return
+
     mMutex = ApiHelper.CreateMutex(lcSecurityAttributes, 0, mName)
 
     If mMutex = 0 Then
@@ -132,8 +134,7 @@ Friend NotInheritable Class Mutex
         Throw New System.Exception("Timed out waiting for mutex-ownership.")
 
       Case ApiHelper.WAIT_ABANDONED
-        Throw New System.Exception("WAIT_ABANDONED returned by " _
-            & "WaitForSingleObject")
+        Return
 
       Case Else
         Throw New System.Exception("Unexpected result returned by " _
