@@ -147,16 +147,16 @@ Public Class Startup
                     End If
 
                     ' This test and the next are complements, so exactly one branch runs.
-                    ' PingWebService is called again in the second test, so each test gets its own
-                    ' ping result.
-                    If Not Instance.SystemServicesAgent().PingWebService() AndAlso
+                    ' PingWebService is called once and both tests share its result.
+                    Dim centralServerAvailable As Boolean = Instance.SystemServicesAgent().PingWebService()
+                    If Not centralServerAvailable AndAlso
                       (BusinessRules.TheStateUsesLocalMIMETOServers AndAlso
                        WIC.Utilities.SystemManager.GetConnectionToLocalDB Is Nothing) Then
                         MsgBox("Connection to the state central server has been lost and the local MIMETO server is not available." + vbCrLf + "Please wait and try again later.", MsgBoxStyle.Information, "Participant List")
                         infoCenterLocation = Nothing
                     End If
 
-                    If Instance.SystemServicesAgent().PingWebService() OrElse
+                    If centralServerAvailable OrElse
                       Not BusinessRules.TheStateUsesLocalMIMETOServers OrElse
                       Not WIC.Utilities.SystemManager.GetConnectionToLocalDB Is Nothing Then
                         infoCenterLocation = SelectClinicLocation(user, am)
@@ -285,8 +285,8 @@ Public Class Startup
         Dim settingsMgr As New SettingsManager
         settings = settingsMgr.GetSettings(authManager.CurrentUser.UserId)
         clinicLocations = appManager.GetClinicLocations(authManager.Locations, authManager.CurrentUser.UserId)
-        ' With zero clinic locations, userLocation keeps the empty Location created above, not
-        ' Nothing, and still goes through the status checks below.
+        ' With zero clinic locations, userLocation is set to Nothing and the status checks
+        ' below are skipped.
         If clinicLocations.Count = 1 Then
             userLocation = clinicLocations(0)
         ElseIf clinicLocations.Count > 1 Then
@@ -299,6 +299,8 @@ Public Class Startup
             Else
                 userLocation = Nothing
             End If
+        Else
+            userLocation = Nothing
         End If
 
         If Not (userLocation Is Nothing) Then
