@@ -193,7 +193,11 @@ Public Class frmBatchIssueHistoryDetail
       Criteria = New Filters
       Criteria.Add(New Filter("AgencyId", OperatorType.Equal, R.AgencyID), ComparerType.And)
       LRD.GetData(LocalReferenceData.TableEnum.Agency, AgencyMapping.GetMappings, sa, Criteria, False)
-      lblAgency.Text = sa(0).Name
+      If sa.Count > 0 Then
+        lblAgency.Text = sa(0).Name
+      Else
+        lblAgency.Text = mSelectedAgencyID
+      End If
       sa = Nothing
     End If
 
