@@ -722,7 +722,7 @@ Public Class frmBatchIssueOptions
 
             ' A right click makes the clicked cell current, which a right click does not do on its
             ' own.
-            If e.Button = Windows.Forms.MouseButtons.Right Then
+            If e.Button = Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
                 Me.DGV.CurrentCell = Me.DGV.Rows(e.RowIndex).Cells(e.ColumnIndex)
             End If
         Catch ex As Exception
