@@ -256,8 +256,11 @@ Partial Public Class frmBatchIssueResolution
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
         Finally
-            ' Issues is hidden again even if the conversion throws.
+            ' Issues is hidden again, and the checkbox column and select-all box shown again, even
+            ' if the conversion throws.
             DGV.Columns(dgvCols.Issues).Visible = False
+            DGV.Columns(dgvCols.IsSelected).Visible = True
+            chkSelectAll.Visible = True
             Me.Cursor = Cursors.Default
         End Try
     End Sub
@@ -469,7 +472,7 @@ Partial Public Class frmBatchIssueResolution
                     ' checked count updates without waiting for the cell to lose focus.
                     DGV.EndEdit()
             End Select
-            If e.Button = Windows.Forms.MouseButtons.Right Then
+            If e.Button = Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
                 ' A right-click moves the current cell to the clicked cell, so the context menu's
                 ' above and below actions measure from that row.
                 DGV.CurrentCell = DGV.Rows(e.RowIndex).Cells(e.ColumnIndex)
