@@ -252,11 +252,12 @@ Public Class frmEBTFIDetail
             ' everyone else gets a message and nothing opens.
             If Wic.[Shared].Security.ApplicationManager.CurrentStaffMember.HasPermission(Wic.Security.AccessLevelTypeEnum.Update, _
                                                   Wic.Security.FeatureTypeEnum.ParticipantEbtAvailREADONLY) Then
-                Dim frmHhEbtAcct As New WIC.Windows.Participant.frmHHEBTAccount
-                With frmHhEbtAcct
-                    .HouseholdID = lblHouseholdIDText.Text
-                    .ShowDialog()
-                End With
+                Using frmHhEbtAcct As New WIC.Windows.Participant.frmHHEBTAccount
+                    With frmHhEbtAcct
+                        .HouseholdID = lblHouseholdIDText.Text
+                        .ShowDialog()
+                    End With
+                End Using
             Else
                 MsgBox(mResourceManager.GetString(ResourceManager.WindowsResourceIDs.Exception_UserDoesNotHaveAccessToScreen), _
                       MsgBoxStyle.Exclamation, _
