@@ -59,7 +59,7 @@ Public Class frmEBTFoodInstrumentSearch
         ' than 7 characters after trimming returns an empty string.
         Dim dateOutput As String = ""
         'validate input length
-        If dateInput.Trim().Length <= 7 Then
+        If dateInput.Trim().Length <= 7 AndAlso dateInput.Contains("/") Then
             Dim arrData() As String
             Dim mm As String
             Dim yyyy As String
