@@ -436,10 +436,11 @@ Partial Public Class frmParticipantList
     Private Sub miViewServiceRedemptions_Click(ByVal sender As Object, ByVal e As EventArgs) _
         Handles miViewServiceSiteRedemptions.Click
 
-        Dim redemptionsForm As New Wic.Windows.FoodInstruments.frmEBTViewServiceSiteRedemptions()
+        Using redemptionsForm As New Wic.Windows.FoodInstruments.frmEBTViewServiceSiteRedemptions()
 
-        ' A new modal instance is opened on every click.
-        redemptionsForm.ShowDialog()
+            ' A new modal instance is opened on every click.
+            redemptionsForm.ShowDialog()
+        End Using
     End Sub
 
 #End Region
