@@ -303,6 +303,7 @@ Partial Public Class frmParticipantList
                 Throw ex
             Finally
                 rm = Nothing
+                If Not Processor Is Nothing Then Processor.Dispose()
             End Try
         Catch ex As Exception
             Throw ex
