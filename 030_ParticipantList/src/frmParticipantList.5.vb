@@ -71,7 +71,7 @@ Partial Public Class frmParticipantList
                     'if agency combobox is disabled because the user only has one agency assigned to him or her 
                     'don't check the agency combobox
                     If txtLastName.Text.Trim.Length = 0 And
-                    txtFirstName.Text.Length = 0 And
+                    txtFirstName.Text.Trim.Length = 0 And
                     txtMiddleInitial.Text.Trim.Length = 0 And
                     uccDateOfBirth.Value Is DBNull.Value And
                     umeSocialSecurityNumber.GetText(MaskMode.Raw).Trim.Length = 0 And
