@@ -475,6 +475,7 @@ Partial Public Class frmParticipantList
         'Display the frmManageConsignedBreastpumps form
         Dim objManageConsignedBreastpumps As New frmManageConsignedBreastpumps
         objManageConsignedBreastpumps.ShowDialog()
+        objManageConsignedBreastpumps.Dispose()
       Else
         MsgBox(Me.mResourceManager.GetString(5001D). _
                Replace("#MSG#", Me.mResourceManager.GetString(5115D)), _
@@ -505,6 +506,7 @@ Partial Public Class frmParticipantList
 
         'display the form
         inventoryForm.ShowDialog()
+        inventoryForm.Dispose()
 
       Catch ex As Exception
 
