@@ -24,10 +24,11 @@ Partial Public Class frmParticipantList
             If WIC.Shared.Security.ApplicationManager.CurrentStaffMember.HasPermission( _
                                                                               WIC.Security.AccessLevelTypeEnum.Manage, _
                                                                               WIC.Security.FeatureTypeEnum.EBTFoodInstrumentIssuance) Then
-                Dim EBTFoodinstrumentSearchForm As New frmEBTFoodInstrumentSearch
+                Using EBTFoodinstrumentSearchForm As New frmEBTFoodInstrumentSearch
 
 
-                EBTFoodinstrumentSearchForm.ShowDialog()
+                    EBTFoodinstrumentSearchForm.ShowDialog()
+                End Using
             Else
                 MsgBox(mResourceManager.GetString(5093), MsgBoxStyle.Exclamation, Me.InitialWindowTitle)
             End If
@@ -301,7 +302,11 @@ Partial Public Class frmParticipantList
     End Sub
 
     Private Sub miInitialContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miInitialContact.Click
-        ShowInitialContactDialog()
+        Try
+            ShowInitialContactDialog()
+        Catch ex As Exception
+            HandleException(ex, Me.InitialWindowTitle)
+        End Try
     End Sub
 
     ''' <summary>
@@ -349,7 +354,7 @@ Partial Public Class frmParticipantList
                 End If
             End If
         Catch ex As Exception
-            Throw ex
+            Throw
         Finally
             InitialContactDialog.Dispose()
         End Try
