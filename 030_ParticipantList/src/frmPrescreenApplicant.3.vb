@@ -147,6 +147,10 @@ Public Property StateWicIdCollection() As Hashtable
                 txtMiddleInitial.Text = String.Empty
                 uccDateOfBirth.Value = System.DBNull.Value
 
+                ' The household is loaded here, before the residence city and county lists are
+                ' bound.
+                mHousehold = ServiceAgents.Instance.ParticipantServicesAgent.GetHousehold(HouseholdId)
+
                 ' The city and county lists are bound before the household values are assigned at
                 ' 163 and 165. SelectedValue can only select an item already in the bound list.
                 LoadResidenceCity(mHousehold.CountyCode)
@@ -158,9 +162,6 @@ Public Property StateWicIdCollection() As Hashtable
                 chkAppHasVOCDoc.Checked = False
                 uccVOCCertEndDate.Value = System.DBNull.Value
                 chkScheduleAppt.Checked = False
-                ' The household is loaded here, after the residence city and county lists have
-                ' already been bound.
-                mHousehold = ServiceAgents.Instance.ParticipantServicesAgent.GetHousehold(HouseholdId)
 
                 txtResidenceAddress.Text = mHousehold.Address
                 umeResidenceState.Text = mHousehold.State
@@ -388,7 +389,7 @@ Public Property StateWicIdCollection() As Hashtable
         Try
             ' ZIP lookup needs both a county and a city selected, and is skipped while
             ' mUpdatingZIP or mUpdatingCounty is set so the ZIP already in the box is left alone.
-            If cboResidenceCounty.SelectedValue.ToString <> "" And cboResidenceCity.SelectedValue.ToString <> "" And Not mUpdatingZIP And Not mUpdatingCounty Then
+            If cboResidenceCounty.SelectedValue IsNot Nothing AndAlso cboResidenceCity.SelectedValue IsNot Nothing AndAlso (cboResidenceCounty.SelectedValue.ToString <> "" And cboResidenceCity.SelectedValue.ToString <> "" And Not mUpdatingZIP And Not mUpdatingCounty) Then
                 filters.Add(New Filter("CountyCd", OperatorType.Equal, cboResidenceCounty.SelectedValue.ToString), ComparerType.And)
                 filters.Add(New Filter("LocalMunicipalityID", OperatorType.Equal, cboResidenceCity.SelectedValue.ToString), ComparerType.And)
                 referenceData.GetData(LocalCache.LocalReferenceData.TableEnum.CountyCity, WIC.Utilities.Mapping.CountyCityByZipMapping.GetMappings, zips, filters, False)
@@ -434,11 +435,11 @@ Public Property StateWicIdCollection() As Hashtable
                               "Please select a ZIP code from the list and click OK" & ControlChars.NewLine & _
                               "or click Cancel and select a different city.", zipString, "ZIP Codes", Me.Text, Me.Icon)
                             If zipChooserForm.ShowDialog() = DialogResult.OK Then
-                                ' The chosen index is used against the sorted zips collection. It
-                                ' is accepted only if it falls inside the number of entries
-                                ' listed.
+                                ' The chosen index is used against the list of unique ZIP codes
+                                ' offered. It is accepted only if it falls inside the number of
+                                ' entries listed.
                                 If zipChooserForm.SelectedItem >= 0 And zipChooserForm.SelectedItem < selectionCount Then
-                                    umeResidenceZip.Text = zips(zipChooserForm.SelectedItem).ZipCode & "0000"
+                                    umeResidenceZip.Text = zipString.Split("|"c)(zipChooserForm.SelectedItem) & "0000"
                                 Else
                                     cboResidenceCity.Focus()
                                 End If
