@@ -325,6 +325,7 @@ Partial Public Class frmPrescreenApplicant
                         Dim citiesList As String = ""
                         Dim cityValueToBeDisplayed As String = ""
                         Dim cityCount As Integer = 0
+                        Dim listedCities As New System.Collections.Generic.List(Of CountyCityByZip)
                         'Display the list of Cities in which the ZIP is found
                         countyCitiesByZip.Sort("CityNameCountyName")
                         For Each countyCity As CountyCityByZip In countyCitiesByZip
@@ -340,6 +341,7 @@ Partial Public Class frmPrescreenApplicant
                             ' only the texts actually listed.
                             If citiesList.IndexOf(cityValueToBeDisplayed) = -1 Then
                                 citiesList &= "|" & cityValueToBeDisplayed
+                                listedCities.Add(countyCity)
                                 cityCount += 1
                             End If
                         Next
@@ -366,9 +368,9 @@ Partial Public Class frmPrescreenApplicant
                                     'Set both the current State Code in the ComboBox and the Profile, if it
                                     'has not been set by default
 
-                                    umeResidenceState.Text = countyCitiesByZip.Item(listPicker.SelectedItem).StateCode
-                                    cboResidenceCounty.Text = countyCitiesByZip.Item(listPicker.SelectedItem).CountyName
-                                    cboResidenceCity.Text = countyCitiesByZip.Item(listPicker.SelectedItem).CityName
+                                    umeResidenceState.Text = listedCities(listPicker.SelectedItem).StateCode
+                                    cboResidenceCounty.Text = listedCities(listPicker.SelectedItem).CountyName
+                                    cboResidenceCity.Text = listedCities(listPicker.SelectedItem).CityName
 
                                 Else
                                     umeResidenceZip.Focus()
