@@ -106,6 +106,7 @@ Partial Public Class frmPrescreenApplicant
                 Else
                     ' Cancelling the VOC dialog stops the prescreen before any duplicate check or
                     ' server save. The Finally block still restores the cursor.
+                    vocCert.Dispose()
                     Return
 
                 End If
@@ -536,6 +537,7 @@ Partial Public Class frmPrescreenApplicant
                     scheduleAppt.HouseHoldId = mMember.HouseholdId
                     scheduleAppt.StateWicId = mMember.StateWicId
                     scheduleAppt.ShowDialog()
+                    scheduleAppt.Dispose()
                 Else
                     MsgBox(resources.GetString(5001D).Replace("#MSG#", resources.GetString(5001D)), MsgBoxStyle.Exclamation, "Applicant Prescreening")
                 End If
@@ -779,10 +781,14 @@ Partial Public Class frmPrescreenApplicant
                         reportParams(24).Name = "parIncomeProof"
                         If memberIncomeContacts.Count > 0 Then
                             reportParams(23).Value = memberIncomeContacts.Item(0).HouseholdSize
-                            ' This assumes the first income contact has at least one income item.
-                            ' An empty list throws here, after the waiting list entry is already
-                            ' saved.
-                            reportParams(24).Value = Wic.LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.HouseholdIncomeVerification, memberIncomeContacts(0).IncomeItems(0).ProofOfIncome, False)
+                            ' The proof of income comes from the first income item of the first
+                            ' income contact, and is left blank when that contact has no income
+                            ' items.
+                            If memberIncomeContacts(0).IncomeItems.Count > 0 Then
+                                reportParams(24).Value = Wic.LocalCache.Dictionary.GetListItemDescription(LocalCache.Dictionary.DictionaryCategoryEnum.HouseholdIncomeVerification, memberIncomeContacts(0).IncomeItems(0).ProofOfIncome, False)
+                            Else
+                                reportParams(24).Value = ""
+                            End If
                         Else
                             reportParams(23).Value = ""
                             reportParams(24).Value = ""
