@@ -158,8 +158,9 @@ Partial Public Class frmPrescreenApplicant
                 mRacialCode = raceEthnicity.SelectedRaceEthnicityCode
             End If
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
+            raceEthnicity.Dispose()
             raceEthnicity = Nothing
         End Try
     End Sub
@@ -185,7 +186,7 @@ Partial Public Class frmPrescreenApplicant
                 End If
             End If
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
     End Sub
 
