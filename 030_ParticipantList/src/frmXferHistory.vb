@@ -112,7 +112,7 @@ Public Class frmXferHistory
                     uccTo.Focus()
                 ElseIf uccFrom.Value Is DBNull.Value Then
                     Me.mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Fatal, Me.mResource.GetString(10011), "", "From")
-                    uccTo.Focus()
+                    uccFrom.Focus()
                 End If
             End If
 
