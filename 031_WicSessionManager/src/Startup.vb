@@ -332,7 +332,7 @@ Public Class Startup
 
             Dim authManager As New AuthenticationManager
 
-            If CheckApplicationInstance() >= 1 AndAlso args(0) = "logoff" Then
+            If CheckApplicationInstance() >= 1 AndAlso args.Length > 0 AndAlso args(0) = "logoff" Then
                 Logout()
                 Exit Sub
             End If
@@ -353,7 +353,7 @@ Public Class Startup
                     WIC.Common.Logger.Write("WicSessionManager not yet running")
                     ConfigureRemoting()
 
-                    If args(0).ToLower.StartsWith(SessionManagerClient.ToLower) Then
+                    If args.Length > 0 AndAlso args(0).ToLower.StartsWith(SessionManagerClient.ToLower) Then
 
                         'This is an auto-login from Spirit after a reboot
                         If args.Length < 3 Then
