@@ -50,7 +50,7 @@ Public Class frmMain
             ' Truncate the string if it is longer than 63 characters because IcoNotify has a character 
             ' limit of 63 characters.
             ' http://support.microsoft.com/default.aspx?kbid=306518
-            txtStatus.Length = 63
+            If txtStatus.Length > 63 Then txtStatus.Length = 63
 
             niSessionManager.Text = txtStatus.ToString
 
@@ -70,6 +70,8 @@ Public Class frmMain
                     Dim file As New StreamWriter(fileName, False)
                     file.Write(Now())
                     file.Close()
+                Else
+                    File.WriteAllText(fileName, Now().ToString())
                 End If
 
             Else
@@ -227,6 +229,7 @@ Public Class frmMain
                     Else
                         ' Continue has rewritten the file, so the next check measures from that
                         ' moment.
+                        frmTimeOutReminder.Dispose()
                         SessionTimer.Start()
                     End If
                 End If
@@ -243,7 +246,7 @@ Public Class frmMain
     Private Sub MIMETOTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIMETOTimer.Tick
         Try
             If WIC.LocalCache.BusinessRules.TheStateUsesLocalMIMETOServers() Then
-                If File.GetLastWriteTime("SessionSettings.xml") > mSettings.LastLoadedAt Then           ' if the file was updated after it was last loaded...
+                If mAuthenticationManager.CurrentUser IsNot Nothing AndAlso mSettings IsNot Nothing AndAlso File.GetLastWriteTime("SessionSettings.xml") > mSettings.LastLoadedAt Then           ' if the file was updated after it was last loaded...
                     mSettings = SessionSettings.Load(True)                          ' force a reload of the sessionSettings file.
                     Dim txtStatus As New System.Text.StringBuilder
                     With txtStatus
