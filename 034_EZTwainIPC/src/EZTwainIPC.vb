@@ -302,7 +302,7 @@ Public Class EZTwainIPC
       Thread.Sleep(EZTwainIPC.WATCH_WAIT)
       pump.ExecutionTime = pump.ExecutionTime + EZTwainIPC.WATCH_WAIT
       If pump.Visible AndAlso pump.ExecutionTime >= 500 Then
-        pump.Visible = False
+        pump.BeginInvoke(New MethodInvoker(AddressOf pump.Hide))
       End If
     Loop Until pump.ExecutionTime > timeOut
     If pump.Executing Then
@@ -590,6 +590,7 @@ Public Class EZTwainIPC
             EZTwain.DIB_WriteToFilename(imgHandle, tiffFilename)
           Finally
             If Not newImgHandle = IntPtr.Zero Then EZTwain.DIB_Free(newImgHandle)
+            newImgHandle = IntPtr.Zero
           End Try
         End If
       Finally
