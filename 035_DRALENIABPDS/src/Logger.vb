@@ -30,6 +30,7 @@ Public Class Logger
 
     Private Shared sw As StreamWriter
     Private Shared CurrentLogFileName As String = ""
+    Private Shared ReadOnly mLogLock As New Object
 
     Shared Sub New()
         ' With the key absent the level stays Nothing, which Append treats as OFF. ToUpper makes
@@ -101,8 +102,9 @@ Public Class Logger
             Dim prcApplication As String = Process.GetCurrentProcess().MainModule.FileName
             'If Level is less than or equal to the configured log level
             If (intLogLevel >= level) Then
-                CheckforLogRollover()
-                SyncLock (sw)
+                SyncLock mLogLock
+                    CheckforLogRollover()
+                    Try
                     ' No date is written because the file name already holds it.
                     sw.Write("{0} : ", DateTime.Now.ToString("HH:mm:ss:fff"))
                     sw.Write("{0} : ", prcApplication)
@@ -110,7 +112,9 @@ Public Class Logger
                     ' one line.
                     sw.WriteLine(message.Replace(vbCrLf, " \n ").Replace(vbLf, " \n "))
                     sw.Flush()
+                    Finally
                     sw.Close()
+                    End Try
                 End SyncLock
             End If
         Catch ex As Exception
@@ -124,13 +128,16 @@ Public Class Logger
     Public Shared Sub Write(ByVal message As String)
         Dim prcApplication As String = Process.GetCurrentProcess().MainModule.FileName
         Try
-            CheckforLogRollover()
-            SyncLock (sw)
+            SyncLock mLogLock
+                CheckforLogRollover()
+                Try
                 sw.Write("{0} : ", DateTime.Now.ToString("HH:mm:ss:fff"))
                 sw.Write("{0} : ", prcApplication)
                 sw.WriteLine(message.Replace(vbCrLf, " \n ").Replace(vbLf, " \n "))
                 sw.Flush()
+                Finally
                 sw.Close()
+                End Try
             End SyncLock
         Catch
         End Try

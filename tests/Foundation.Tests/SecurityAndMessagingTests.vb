@@ -87,3 +87,21 @@ Public Class MemoryMappedCacheTests
     End Sub
 
 End Class
+
+Public Class LoggerTests
+
+    ''' <summary>A write that fails once the day's log is open (no message) leaves the log free for the next write.</summary>
+    <Fact>
+    Public Sub AWriteThatFailsLeavesTheLogOpenToTheNextWrite()
+        Dim marker As String = "logger-test-" & Guid.NewGuid().ToString("N")
+        Dim logFile As String = IO.Path.Combine(Environment.SystemDirectory, "Logfiles\DRALENIA.BPDS") & "\" & Now.ToString("yyyyMMdd") & ".log"
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath(logFile)))
+        DRALENIA.BPDS.Logger.Write(Nothing)
+        DRALENIA.BPDS.Logger.Write(marker)
+
+        Using reader As New IO.StreamReader(New IO.FileStream(logFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite))
+            Assert.Contains(marker, reader.ReadToEnd())
+        End Using
+    End Sub
+
+End Class
