@@ -7,6 +7,7 @@ Imports WIC.Vendor
 Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
 Imports System.Threading
+Imports System.Text.RegularExpressions
 Imports System.Runtime.Remoting
 Imports System.Runtime.Remoting.Channels
 Imports System.Runtime.Remoting.Channels.Tcp
@@ -66,13 +67,13 @@ Public Class Startup
                     'allow start-up
                     Dim _isVendorAlreadypened As Boolean = False
                     ' Another process with the same name counts as a duplicate when its main
-                    ' window title contains the vendor id, ignoring case. This is a substring
-                    ' test, so id "12" also matches a title containing "123". A process with no
+                    ' window title contains the vendor id, ignoring case. The id must stand alone,
+                    ' so id "12" does not match a title containing "123". A process with no
                     ' window title never matches. Only the folder's own instances are read (under Mono a
                     ' process of the machine that ended after the list was taken threw on its name).
                     For Each thisProc As Process In WIC.Common.Utilities.GetProcessesByName(Process.GetCurrentProcess().ProcessName)
                         If Process.GetCurrentProcess().ProcessName = thisProc.ProcessName And Not Process.GetCurrentProcess().Id = thisProc.Id Then
-                            If InStr(thisProc.MainWindowTitle, _frmVendorFolder.VendorInfo.Vendor.VendorId, CompareMethod.Text) > 0 Then
+                            If Regex.IsMatch(thisProc.MainWindowTitle, "(?<![0-9A-Za-z])" & Regex.Escape(CStr(_frmVendorFolder.VendorInfo.Vendor.VendorId)) & "(?![0-9A-Za-z])", RegexOptions.IgnoreCase) Then
                                 _isVendorAlreadypened = True
                                 Exit For
                             End If
