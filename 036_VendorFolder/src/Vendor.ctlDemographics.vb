@@ -90,6 +90,7 @@ Partial Public Class ctlDemographics
                 End If
 
             End If
+            aContactManagerForm.Dispose()
 
         Catch ex As Exception
             Me.HandleException(ex)
@@ -153,6 +154,7 @@ Partial Public Class ctlDemographics
             aAddressManagerForm.CtlAddressManager1.Address = Address
 
             aAddressManagerForm.ShowDialog(Me)
+            aAddressManagerForm.Dispose()
 
             ' Always update the contents of the address and contract grids, in case the user cancel out of the 
             ' manager - a new address may have just been "automatically" added to the data set, and we want to keep the
@@ -338,6 +340,7 @@ Partial Public Class ctlDemographics
         Catch ex As Exception
             Me.HandleException(ex)
         End Try
+        aWholesalerForm.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -444,6 +447,7 @@ Partial Public Class ctlDemographics
         Catch ex As Exception
             Me.HandleException(ex)
         End Try
+        aWholesalerForm.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
