@@ -174,10 +174,10 @@ Partial Public Class ctlDemographics
             Else
                 btnEditOwner.Enabled = False
             End If
-            AddHandler cboOwner.SelectedIndexChanged, AddressOf cboOwner_SelectedIndexChanged
         Catch ex As Exception
             HandleException(ex)
         Finally
+            AddHandler cboOwner.SelectedIndexChanged, AddressOf cboOwner_SelectedIndexChanged
             corporateOwners = Nothing
         End Try
     End Sub
