@@ -272,7 +272,7 @@ Partial Public Class ctlDemographics
                     ' remaining controls visibility and enabled state.
                     Me.cboPrimaryAgency.Visible = False
                     Me.lblPrimaryAgency.Visible = False
-                    Me.lstSharedAgencies.Visible = True
+                    Me.lstSharedAgencies.Visible = False
                     Me.lblSharedLocalClinics.Text = "Shared Local Clinics"
                     Me.lstSharedLocalClinics.Visible = True
                     Me.LoadSharedLocalClinics()
@@ -578,7 +578,7 @@ Partial Public Class ctlDemographics
             End If
 
             'Primary Agency 
-            If Me.cboPrimaryAgency.Visible And Me.cboPrimaryAgency.Enabled = False Then
+            If Me.cboPrimaryAgency.Visible And Me.cboPrimaryAgency.SelectedIndex = -1 Then
                 mBrokenRules.Add(Rule.LevelTypeEnum.Error, rmResourceManager.GetString(WIC.Common.ResourceManager.MessageKeysEnum.EB_10041).Replace("{Control Label}", CStr(Me.lblPrimaryAgency.Text)), "", CType(Me.cboPrimaryAgency.Tag, String))
             End If
             'Validation added for Vendor Direction Enhancement-16230

@@ -205,6 +205,25 @@ Public Class VendorFolderJobTests
         Assert.Equal("010", info.VendorAgencies.Cast(Of VendorAgency)().Single(Function(a) a.IsPrimaryAgency).AgencyId)
     End Sub
 
+    ''' <summary>Issue 135: Demographics page 3 of a vendor with no primary agency chosen is refused for its Primary Agency.</summary>
+    <Fact>
+    Public Sub APageThreeWithNoPrimaryAgencyIsRefused()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('308', 'No Agency Market', '3008', '3')")
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("308"), GetType(VendorInfo)), VendorInfo)
+        Dim refused As FormVerificationException = Nothing
+        Using host As New DRALENIA.BPDS.Windows.Forms.Form, demographics As New VendorFolder.ctlDemographics With {.VendorInfo = info}
+            host.Controls.Add(demographics)
+            host.Show()
+            demographics.Initialize()
+            Dim tabs = CType(host.Controls.Find("utcDemographics", True).Single(), Infragistics.Win.UltraWinTabControl.UltraTabControl)
+            tabs.SelectedTab = CType(host.Controls.Find("utpPage3", True).Single(), Infragistics.Win.UltraWinTabControl.UltraTabPageControl).Tab
+            refused = Assert.Throws(Of FormVerificationException)(Sub() demographics.PageThreeVerify())
+        End Using
+        Assert.Contains(refused.BrokenRules.Cast(Of DRALENIA.BPDS.Rule)(), Function(r) r.Tag = "PrimaryAgency")
+    End Sub
+
     ''' <summary>VF3 (issue 79): an Inventory Audit - First Visit added to the Event Log opens on a new audit, which its Initial
     ''' Inventory saves under a new Inventory Audit event of the vendor.</summary>
     <Fact>
