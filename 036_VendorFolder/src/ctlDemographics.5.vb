@@ -468,7 +468,7 @@ Partial Public Class ctlDemographics
                     For n = 0 To newVendorAgencies.Count - 1
                         changeAdded = False
                         For x = 0 To mVendorInfo.VendorAgencies.Count - 1
-                            If newVendorAgencies(n).AgencyId = mVendorInfo.VendorAgencies(x).AgencyId Then
+                            If newVendorAgencies(n).AgencyId = mVendorInfo.VendorAgencies(x).AgencyId AndAlso newVendorAgencies(n).IsPrimaryAgency = mVendorInfo.VendorAgencies(x).IsPrimaryAgency Then
                                 changeAdded = True
                                 Exit For
                             End If

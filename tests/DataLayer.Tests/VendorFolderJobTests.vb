@@ -224,6 +224,30 @@ Public Class VendorFolderJobTests
         Assert.Contains(refused.BrokenRules.Cast(Of DRALENIA.BPDS.Rule)(), Function(r) r.Tag = "PrimaryAgency")
     End Sub
 
+    ''' <summary>Issue 135: the primary agency moved on Demographics page 3 to an agency already shared, the old primary
+    ''' staying shared, is the vendor's new primary agency.</summary>
+    <Fact>
+    Public Sub APrimaryAgencyMovedToASharedAgencyIsTheNewPrimary()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('306', 'Two Agency Market', '3006', '3')")
+        central.ExecuteNonQuery("INSERT INTO VENDORLAASSOCIATION (VENDORID, AGENCYID, PRIMARYAGENCY) VALUES ('306', '000', 'Y'), ('306', '010', 'N')")
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("306"), GetType(VendorInfo)), VendorInfo)
+        Using host As New DRALENIA.BPDS.Windows.Forms.Form, demographics As New VendorFolder.ctlDemographics With {.VendorInfo = info}
+            host.Controls.Add(demographics)
+            host.Show()
+            demographics.Initialize()
+            Dim tabs = CType(host.Controls.Find("utcDemographics", True).Single(), Infragistics.Win.UltraWinTabControl.UltraTabControl)
+            tabs.SelectedTab = CType(host.Controls.Find("utpPage3", True).Single(), Infragistics.Win.UltraWinTabControl.UltraTabPageControl).Tab
+            CType(host.Controls.Find("cboPrimaryAgency", True).Single(), System.Windows.Forms.ComboBox).SelectedValue = "010"
+            Dim sharedAgencies = CType(host.Controls.Find("lstSharedAgencies", True).Single(), System.Windows.Forms.ListBox)
+            sharedAgencies.SetSelected(sharedAgencies.Items.Cast(Of WIC.Utilities.Agency)().ToList().FindIndex(Function(a) a.AgencyId = "000"), True)
+            demographics.GetPageThreeControlValues()
+        End Using
+        Assert.Equal("010", info.VendorAgencies.Cast(Of VendorAgency)().Single(Function(a) a.IsPrimaryAgency).AgencyId)
+    End Sub
+
     ''' <summary>VF3 (issue 79): an Inventory Audit - First Visit added to the Event Log opens on a new audit, which its Initial
     ''' Inventory saves under a new Inventory Audit event of the vendor.</summary>
     <Fact>
