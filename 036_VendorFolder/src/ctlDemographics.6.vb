@@ -470,11 +470,9 @@ Partial Public Class ctlDemographics
                     End If
             End Select
         Catch ex As Exception
-            ' Only business exceptions reach the user. Any other exception raised in this handler
-            ' is dropped without a message.
-            If TypeOf ex Is BusinessObjectException Then
-                HandleException(ex)
-            End If
+            ' Business exceptions and any other exception raised in this handler are reported to
+            ' the user.
+            HandleException(ex)
         End Try
     End Sub
 
