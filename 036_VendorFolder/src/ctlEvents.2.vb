@@ -681,6 +681,8 @@ Partial Public Class ctlEvents
 
             End If
 
+            If lcTreeNode Is Nothing Then Return
+
             Dim loPermCheck As WIC.Windows.Vendor.CheckVendorEventPermissions = _
                 New WIC.Windows.Vendor.CheckVendorEventPermissions(lcTreeNode.NodeInfo.TypeId, _
                                                                    WIC.Security.AccessLevelTypeEnum.Read, _
