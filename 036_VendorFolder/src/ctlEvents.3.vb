@@ -217,13 +217,13 @@ Partial Public Class ctlEvents
         ' changes the result.
         Dim OccType As VendorStatusEnum.VendorEventOrActivity = VendorStatusEnum.VendorEventOrActivity.Activity
 
-        If currentNode.NodeInfo.TreeNodeType = TreeNodeTypeEnum.VendorEvent Then
-            OccType = VendorStatusEnum.VendorEventOrActivity.Event
-        End If
         btnAddEvent.Enabled = True
         If currentNode Is Nothing Then
             LockAllButtons()
             Return
+        End If
+        If currentNode.NodeInfo.TreeNodeType = TreeNodeTypeEnum.VendorEvent Then
+            OccType = VendorStatusEnum.VendorEventOrActivity.Event
         End If
         ' Delete and Add Activity depend on the vendor status allowing this type, and they are
         ' always off on the root node.
@@ -443,7 +443,7 @@ Partial Public Class ctlEvents
                 Exit Sub
             End If
             Select Case CurrentNodeInfo.Occurence.Type
-                Case EventsTypeEnum.DocumentReview
+                Case EventsTypeEnum.NonComplianceBuy
                     MsgBox("Compliance Buys may not be deleted. The benefit(s) must be voided.", MsgBoxStyle.Exclamation, "Vendor Folder")
                     Exit Sub
                 Case 13
