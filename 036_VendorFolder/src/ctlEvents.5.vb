@@ -88,8 +88,8 @@ Partial Public Class ctlEvents
                 ' With no matching follow-up this yields FollowupActivityID=0. Event is always
                 ' "View" here, and only Mode varies, taking "Add", "Edit" or "View".
                 CRUrl = CRUrl.ToString() + "?UserId=" + userId + "&VendorID=" + mVendorInfo.Vendor.VendorId + "&Event=" + eventName + "&Mode=" + mode1 + "&FollowupActivityID=" + faid.ToString() + "&EventID=" + EorF.OccurenceID.ToString
-                Dim browserProcess As New Process
-                Process.Start("iexplore.exe", CRUrl)
+                Using browserProcess As Process = Process.Start("iexplore.exe", CRUrl)
+                End Using
 
             Case Constants.OccurrenceType.ChangeApplicant
 
@@ -278,8 +278,8 @@ Partial Public Class ctlEvents
 
                 ' Unlike the Application branch, no EventID is sent and Event is fixed to "View".
                 CRUrl = CRUrl.ToString() + "?UserId=" + userId + "&VendorID=" + mVendorInfo.Vendor.VendorId + "&Event=View&Mode=" + mode1 + "&FollowupActivityID=" + faid
-                Dim browserProcess As New Process
-                Process.Start("iexplore.exe", CRUrl)
+                Using browserProcess As Process = Process.Start("iexplore.exe", CRUrl)
+                End Using
 
             Case Constants.OccurrenceType.IssueRenewalContract
                 Dim faid As String
@@ -335,11 +335,11 @@ Partial Public Class ctlEvents
                 End If
 
                 CRUrl = CRUrl.ToString() + "?UserId=" + userId + "&VendorID=" + mVendorInfo.Vendor.VendorId + "&Event=Renewal&Mode=" + mode1 + "&FollowupActivityID=" + faid + "&EventID=" + eid
-                Dim browserProcess As New Process
                 ' The user is told before the browser starts, because the folder closes straight
                 ' after.
                 MsgBox("Vendor Folder will be closed during the Renewal process.", MsgBoxStyle.Information, "Vendor Folder")
-                browserProcess = Process.Start("iexplore.exe", CRUrl)
+                Using browserProcess As Process = Process.Start("iexplore.exe", CRUrl)
+                End Using
                 ' Assumes this control sits exactly three levels below an frmVendorFolder. CType
                 ' throws InvalidCastException if that nesting changes. The browser has already
                 ' been started at this point, so the folder closes after the hand-off.
@@ -628,9 +628,9 @@ Partial Public Class ctlEvents
                     ' activity's own ID. For example, ParentID 12 and OccurenceID 40 give
                     ' "&EventID=12&FollowupActivityID=40".
                     ContCRUrl2 = ContCRUrl2.ToString() + "?UserId=" + userId + "&VendorID=" + mVendorInfo.Vendor.VendorId + "&Event=" + "IssueContract" + "&Mode=" + mode1 + "&EventID=" + EorF.ParentID.ToString() + "&FollowupActivityID=" + EorF.OccurenceID.ToString()
-                    Dim Process2 As New Process
                     MsgBox("Vendor Folder will be closed during Contract Issuance process.", MsgBoxStyle.Information, "Vendor Folder")
-                    Process2 = Process.Start("iexplore.exe", ContCRUrl2)
+                    Using Process2 As Process = Process.Start("iexplore.exe", ContCRUrl2)
+                    End Using
                     CType(Me.Parent.Parent.Parent, frmVendorFolder).Close()
                 Else
                     MsgBox("The vendor must be in Applicant status to add this activity.", MsgBoxStyle.Information, "Follow-up Activities")
