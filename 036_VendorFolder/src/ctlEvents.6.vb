@@ -150,6 +150,7 @@ Partial Public Class ctlEvents
             End Select
 
             SendLetterForm.ShowDialog()
+            SendLetterForm.Dispose()
 
             ' The event was saved before the letter dialog opened, so it is added to the tree
             ' whatever that dialog returns.
@@ -162,6 +163,8 @@ Partial Public Class ctlEvents
 
         Catch ex As Exception
             HandleException(ex)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -186,6 +189,7 @@ Partial Public Class ctlEvents
                 Dim SendLetterForm As New frmSendLetters(fa_returned, mVendorInfo, VendorLetterTypeEnum.BlankDocLetter, "Send Vendor Waiting List Letter", Nothing)
                 SendLetterForm.VendorLetterType = VendorLetterTypeEnum.WaitingListAcknowledgementLetter
                 SendLetterForm.ShowDialog()
+                SendLetterForm.Dispose()
             End If
 
             ' Only Add places the saved activity in the tree. Other modes save without changing
@@ -196,6 +200,8 @@ Partial Public Class ctlEvents
 
         Catch ex As Exception
             HandleException(ex)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
     End Sub
@@ -333,6 +339,9 @@ Partial Public Class ctlEvents
         Finally
             ' Resets the wait cursor set on the add path, including when an exception is rethrown.
             Me.Cursor = System.Windows.Forms.Cursors.Default
+            If sldlg IsNot Nothing Then
+                sldlg.Dispose()
+            End If
         End Try
     End Sub
 
@@ -373,6 +382,7 @@ Partial Public Class ctlEvents
                     SendLetterForm.ScheduleDate = lstdlg.ScheduledDate
                     SendLetterForm.TrainingType = lstdlg.TrainingTypeDescription
                     SendLetterForm.ShowDialog()
+                    SendLetterForm.Dispose()
 
                     tvEventLog.AddOccurence(VE, Integer.MinValue)
 
@@ -397,6 +407,7 @@ Partial Public Class ctlEvents
                         SendLetterForm.TrainingType = lstdlg.TrainingTypeDescription
                         SendLetterForm.Mode = mode
                         SendLetterForm.ShowDialog()
+                        SendLetterForm.Dispose()
                         ' Edits sync the existing tree node instead of adding a new one.
                         tvEventLog.SyncTreeToOccurence(VE)
 
@@ -409,6 +420,7 @@ Partial Public Class ctlEvents
         Finally
             ' Resets the cursor on every path, including when HandleException handled an error.
             Me.Cursor = System.Windows.Forms.Cursors.Default
+            lstdlg.Dispose()
         End Try
 
 
