@@ -67,11 +67,6 @@ Partial Public Class ctlEvents
                     msg = String.Format(ResourceManager.GetString(5109D), "add", "Inventory Audit")
                     RaiseBusinessException(msg, Nothing)
                 End If
-                If formMode = FormModeTypeEnum.Edit Then
-                    Dim msg As String
-                    msg = String.Format(ResourceManager.GetString(5109D), "edit", "Inventory Audit")
-                    RaiseBusinessException(msg, Nothing)
-                End If
             Case ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.View, InvAuditPermission)
                 ' View Only, cannot add or edit
                 If formMode = FormModeTypeEnum.Add Then
@@ -155,6 +150,7 @@ Partial Public Class ctlEvents
             ' one's message is shown.
             If ErrorMessage <> "" Then
 
+                inventoryAuditDialog.Dispose()
                 inventoryAuditDialog = Nothing
                 If inventoryAuditDialog Is Nothing Then
                     MsgBox(ErrorMessage, MsgBoxStyle.Exclamation, "Vendor Folder")
@@ -273,6 +269,7 @@ Partial Public Class ctlEvents
                                     Dim oTempNode As WicTreeNode = firstOccOfTheNewOcc.GetChildWithTypeID(54)
                                     If (oTempNode Is Nothing) Then
                                         tvEventLog.SelectedNode = firstOccOfTheNewOcc
+                                        inventoryAuditDialog.Dispose()
                                         inventoryAuditDialog = Nothing
                                         Exit For
                                     End If
@@ -727,6 +724,7 @@ Partial Public Class ctlEvents
         Catch ex As Exception
             Throw
         Finally
+            diag.Dispose()
             diag = Nothing
         End Try
     End Sub
