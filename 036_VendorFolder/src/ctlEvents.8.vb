@@ -76,15 +76,9 @@ Partial Public Class ctlEvents
             Case FollowupActivitiesTypeEnum.BeginApplication, FollowupActivitiesTypeEnum.CompleteforProvisionalEnrollment, FollowupActivitiesTypeEnum.CompleteforEnrollment ' Revert vendor status back to Applicant
                 Dim VIO As String = String.Empty
 
-                If tvEventLog.SelectedNode.NodeInfo.TypeId = FollowupActivitiesTypeEnum.CompleteforEnrollment Then
-                    ' CompleteforEnrollment sets Enrolled. BeginApplication and
-                    ' CompleteforProvisionalEnrollment set Applicant.
-                    mVendorInfo.Vendor.CurrentStatus = VendorStatusEnum.Enrolled
-                Else
-                    mVendorInfo.Vendor.CurrentStatus = VendorStatusEnum.Applicant
-                End If
-
-                VIO = Utilities.FromObjectToXML(mVendorInfo)
+                ' CompleteforEnrollment, BeginApplication and
+                ' CompleteforProvisionalEnrollment all set Applicant.
+                mVendorInfo.Vendor.CurrentStatus = VendorStatusEnum.Applicant
 
                 '' Avoid sending object that is more than required as it exceeds the limitation imposed by the config file
                 mVendorInfo.Vendor.AddressesAndContacts = Nothing
@@ -93,6 +87,8 @@ Partial Public Class ctlEvents
                 mVendorInfo.VendorClinics = Nothing
                 mVendorInfo.VendorEvents = Nothing
                 mVendorInfo.VendorNotes = Nothing
+
+                VIO = Utilities.FromObjectToXML(mVendorInfo)
 
                 Dim result As String
                 result = ServiceAgents.ServiceInstance.VendorServices.SaveVendorInfo(VIO)
