@@ -141,6 +141,7 @@ Partial Public Class ctlEventsTab
 #Region " Public Methods "
     Public Sub Clear()
         mContractLoaded = ""
+        dgEventsActivities.DataSource = Nothing
         dgEventsActivities.RowCount = 0
     End Sub
     Public Sub Initialize(ByVal vendorinfo As VendorInfo, ByVal contractStartDate As Date, ByVal contractEndDate As Date, ByVal contract As String, Optional ByVal StartingID As Integer = -1)
