@@ -249,6 +249,7 @@ Public Class ctlFoodPricing
         OverMaxPercentColumn.SortMode = DataGridViewColumnSortMode.Programmatic
 
         With dgPriceSurvey.Columns
+            .Clear()
             .Add(DistributionItemIdColumn)
             .Add(DescriptionColumn)
             .Add(IncludedInAverageColumn)
@@ -449,7 +450,7 @@ Public Class ctlFoodPricing
 
             Dim PeerGroupAveragePriceTotal As Double = 0
             Dim I As Integer
-            Dim N As Integer = dgFoodBasket.VisibleRowCount - 1
+            Dim N As Integer = dgFoodBasket.BindingContext(dgFoodBasket.DataSource, dgFoodBasket.DataMember).Count - 1
             For I = 0 To N
                 VendorPriceTotal += CDbl(dgFoodBasket(I, 3)) 'Vendor price
                 PeerGroupAveragePriceTotal += CDbl(dgFoodBasket(I, 4)) 'Peer group average price
@@ -471,9 +472,9 @@ Public Class ctlFoodPricing
             Dim PeerGroupAveragePriceTotal As Double = 0
             Dim OverallPercent As String = String.Empty
             Dim I As Integer
-            ' Sums rows 0 through VisibleRowCount - 1. With no visible rows N is -1, the loop is
+            ' Sums every bound row. With no rows N is -1, the loop is
             ' skipped and both totals stay 0.
-            Dim N As Integer = dgFoodBasket.VisibleRowCount - 1
+            Dim N As Integer = dgFoodBasket.BindingContext(dgFoodBasket.DataSource, dgFoodBasket.DataMember).Count - 1
             Dim NewOverallPercent As Decimal
             For I = 0 To N
                 ' Columns 3 and 4 are taken by position. With the style built in
