@@ -251,9 +251,9 @@ Partial Public Class frmNewPriceList
         Me.Cursor = Cursors.WaitCursor
         Try
 
-            ' Only '/' and the digits reach the text. T, F, M and L are also suppressed as typed
+            ' Only '/', the digits and Backspace reach the text. T, F, M and L are also suppressed as typed
             ' characters, but the Select below still sets the date from them.
-            e.Handled = Not IsDate(CInt(AscW(e.KeyChar)))
+            e.Handled = Not IsDate(CInt(AscW(e.KeyChar))) AndAlso e.KeyChar <> ControlChars.Back
 
             Select Case e.KeyChar
 
@@ -265,12 +265,12 @@ Partial Public Class frmNewPriceList
                 Case "F"c
                     'First day of this month
 
-                    Me.uccPricelistDate.Value = CDate(Date.Today.Month.ToString() & "/01/" & Date.Today.Year.ToString())
+                    Me.uccPricelistDate.Value = New Date(Date.Today.Year, Date.Today.Month, 1)
 
                 Case "M"c
                     'Middle of this month
 
-                    Me.uccPricelistDate.Value = CDate(Date.Today.Month.ToString() & "/15/" & Date.Today.Year.ToString())
+                    Me.uccPricelistDate.Value = New Date(Date.Today.Year, Date.Today.Month, 15)
 
                 Case "L"c
                     'Last day of this month
