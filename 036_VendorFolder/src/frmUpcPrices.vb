@@ -91,7 +91,12 @@ Public Class frmUpcPrices
             End If
 
         Catch ex As Exception
-            DirectCast(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
+            Dim HostForm As DRALENIA.BPDS.Windows.Forms.Form = TryCast(ParentForm, DRALENIA.BPDS.Windows.Forms.Form)
+            If HostForm IsNot Nothing Then
+                HostForm.HandleException(ex, HostForm.Text)
+            Else
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         Finally
 
         End Try
