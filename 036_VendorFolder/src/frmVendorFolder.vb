@@ -179,9 +179,10 @@ Public Class frmVendorFolder
                             End If
                             ' Events and notes are left out of the save payload. They are loaded
                             ' and kept separately.
-                            mVendorInfo.VendorEvents = Nothing
-                            mVendorInfo.VendorNotes = Nothing
                             mVendorInfo.OtherWicProgramsServedListItems.Compact()
+                            Dim mSaveVendorInfo As VendorInfo = CType(mVendorInfo.Copy, VendorInfo)
+                            mSaveVendorInfo.VendorEvents = Nothing
+                            mSaveVendorInfo.VendorNotes = Nothing
 
                             ' Each removed row goes back into the list as a key-only stub marked
                             ' Deleted, so the serialized payload tells the service what to remove.
@@ -197,7 +198,7 @@ Public Class frmVendorFolder
                                         mVendorAgencyDeleted.VendorId = CType(mVendorAgencyToDeleted(0).OriginalValue, String)
                                         mVendorAgencyDeleted.AgencyId = CType(mVendorAgencyToDeleted(1).OriginalValue, String)
                                         mVendorAgencyDeleted.Deleted = True
-                                        mVendorInfo.VendorAgencies.Add(mVendorAgencyDeleted)
+                                        mSaveVendorInfo.VendorAgencies.Add(mVendorAgencyDeleted)
                                     Next
                                 End If
                             End If
@@ -212,7 +213,7 @@ Public Class frmVendorFolder
                                         mVendorClinicAssociationDeleted.AgencyId = CType(mVendorClinicAssociationToDeleted(1).OriginalValue, String)
                                         mVendorClinicAssociationDeleted.ServiceSiteId = CType(mVendorClinicAssociationToDeleted(2).OriginalValue, String)
                                         mVendorClinicAssociationDeleted.Deleted = True
-                                        mVendorInfo.VendorClinics.Add(mVendorClinicAssociationDeleted)
+                                        mSaveVendorInfo.VendorClinics.Add(mVendorClinicAssociationDeleted)
                                     Next
                                 End If
                             End If
@@ -227,12 +228,12 @@ Public Class frmVendorFolder
                                         mWicProgramDeleted.VendorId = CType(mWicProgramToDeleted(0).OriginalValue, String)
                                         mWicProgramDeleted.OtherProgramId = CType(mWicProgramToDeleted(1).OriginalValue, Integer)
                                         mWicProgramDeleted.Deleted = True
-                                        mVendorInfo.OtherWicProgramsServedListItems.Add(mWicProgramDeleted)
+                                        mSaveVendorInfo.OtherWicProgramsServedListItems.Add(mWicProgramDeleted)
                                     Next
                                 End If
                             End If
 
-                            mStringXML = Utilities.FromObjectToXML(mVendorInfo)
+                            mStringXML = Utilities.FromObjectToXML(mSaveVendorInfo)
 
                             '*************************************************************
                             'Save changes to the demographics tab
@@ -258,7 +259,11 @@ Public Class frmVendorFolder
                                 ' Events and notes may have been loaded after the baseline was
                                 ' copied. Carrying them onto the baseline keeps the revert below
                                 ' from dropping them.
-                                mOriginalVendorInfo.VendorEvents = CType(mVendorInfo.VendorEvents.Copy, VendorEvents)
+                                If mVendorInfo.VendorEvents Is Nothing Then
+                                    mOriginalVendorInfo.VendorEvents = Nothing
+                                Else
+                                    mOriginalVendorInfo.VendorEvents = CType(mVendorInfo.VendorEvents.Copy, VendorEvents)
+                                End If
                                 Dim VendorNotes As New VendorNotes
                                 VendorNotes = mVendorInfo.VendorNotes
                                 mOriginalVendorInfo.VendorNotes = VendorNotes
