@@ -87,10 +87,10 @@ Imports System.Reflection
                 Dim objClass As DRALENIA.BPDS.BusinessObject
                 ' A nested object is only descended into, never created, so it must already exist
                 ' and be a BusinessObject.
-                If (TypeInheritsFrom(fld.FieldType, GetType(DRALENIA.BPDS.Base.BusinessObjectBase))) Then
+                If (pos >= 0 AndAlso TypeInheritsFrom(fld.FieldType, GetType(DRALENIA.BPDS.Base.BusinessObjectBase))) Then
                     pos = fieldName.IndexOf(".")
                     Dim subFieldName As String = fieldName.Substring(pos + 1)
-                    objClass = t.InvokeMember(levelName, BindingFlags.GetField Or BindingFlags.GetProperty, Nothing, Me, New Object() {})
+                    objClass = t.InvokeMember(levelName, BindingFlags.GetField Or BindingFlags.GetProperty Or BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase, Nothing, Me, New Object() {})
                     objType = objClass.GetType()
                     objClass.SetValue(subFieldName, value)
                 Else
@@ -110,7 +110,7 @@ Imports System.Reflection
                 If (TypeInheritsFrom(prop.PropertyType, GetType(DRALENIA.BPDS.Base.BusinessObjectBase))) Then
                     pos = fieldName.IndexOf(".")
                     Dim subFieldName As String = fieldName.Substring(pos + 1)
-                    objClass = t.InvokeMember(levelName, BindingFlags.GetField Or BindingFlags.GetProperty, Nothing, Me, New Object() {})
+                    objClass = t.InvokeMember(levelName, BindingFlags.GetField Or BindingFlags.GetProperty Or BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase, Nothing, Me, New Object() {})
                     objType = objClass.GetType()
                     objClass.SetValue(subFieldName, value)
                 Else
@@ -153,7 +153,7 @@ Imports System.Reflection
 
                 Dim fld As System.Reflection.FieldInfo = _
                     t.GetField(levelName, bindFieldFlags)
-                If (TypeInheritsFrom(fld.FieldType, GetType(DRALENIA.BPDS.Base.BusinessObjectBase))) Then
+                If (pos >= 0 AndAlso TypeInheritsFrom(fld.FieldType, GetType(DRALENIA.BPDS.Base.BusinessObjectBase))) Then
                     pos = fieldName.IndexOf(".")
                     Dim subFieldName As String = fieldName.Substring(pos + 1)
                     Dim objClass As DRALENIA.BPDS.BusinessObject = t.InvokeMember(levelName, bindFieldFlags, Nothing, Me, New Object() {})
@@ -342,7 +342,7 @@ Imports System.Reflection
                 End If
             ElseIf Not Value.OriginalValue Is Nothing Then
                 ' Compares the text forms, so Int32 5 equals Int64 5, but "5.0" differs from "5".
-                If Not String.Equals(Value.OriginalValue.ToString(), GetValue(Value.PropertyName).ToString()) Then
+                If GetValue(Value.PropertyName) Is Nothing OrElse Not String.Equals(Value.OriginalValue.ToString(), GetValue(Value.PropertyName).ToString()) Then
                     Return True
                 End If
             End If
