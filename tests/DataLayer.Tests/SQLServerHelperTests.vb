@@ -107,4 +107,29 @@ Public Class SQLServerHelperTests
         Assert.Contains("Exec dbo.GetNextValue @AddressID output, 'Address'", sql)
     End Sub
 
+    <Fact>
+    Public Sub AnUpdateAfterTheKeyWasChangedInMemoryWritesTheRowItWasLoadedFrom()
+        Dim helper = mServer.NewHelper()
+        Dim first As Address = NewAddress("Carbondale")
+        helper.Save(first)
+        Dim second As Address = NewAddress("Carbondale")
+        helper.Save(second)
+
+        Dim loaded As New Address()
+        loaded.AddressID = first.AddressID
+        helper.Load(loaded)
+        loaded.AddressID = second.AddressID
+        loaded.City = "Marion"
+        helper.Save(loaded)
+
+        Dim moved As New Addresses()
+        helper.Search(AddressMapping.GetMappings(), moved, CityFilter("Marion"))
+        Assert.Equal(1, moved.Count)
+        Assert.Equal(first.AddressID, moved(0).AddressID)
+        Dim untouched As New Address()
+        untouched.AddressID = second.AddressID
+        helper.Load(untouched)
+        Assert.Equal("Carbondale", untouched.City)
+    End Sub
+
 End Class

@@ -489,7 +489,7 @@ Protected Sub Update(ByVal BO As BusinessObject, ByVal Command As IDbCommand)
         End If
 
         MapNonKeyParameters(.Parameters, BO)
-        MapKeyParameters(.Parameters, BO)
+        MapKeyParametersUsingOriginalFieldValues(.Parameters, BO)
         LogSql(Command)
         .ExecuteNonQuery()
         SaveOriginal(BO)
@@ -1060,7 +1060,7 @@ Protected Sub SaveOriginal(ByVal oParms As IDataParameterCollection, ByRef PO As
             End If
             ' With prefix ":" and column ID, the parameter looked for is ":VID".
             If oParms.Contains(ParameterPrefix & "V" & fieldMapping.ColumnName) Then
-                FieldValue.OriginalValue = PO.ConverttoPropertyType(fieldMapping.PropertyName, oParms.Item(ParameterPrefix & "V" & fieldMapping.Generator.OutputPropertyName).Value)
+                FieldValue.OriginalValue = PO.ConverttoPropertyType(fieldMapping.PropertyName, oParms.Item(ParameterPrefix & "V" & fieldMapping.ColumnName).Value)
                 PO.SetValue(fieldMapping.PropertyName, FieldValue.OriginalValue)
             End If
     ElseIf fieldMapping.FieldType = FieldMapping.FieldTypeEnum.ftUseSequenceForNew Then
