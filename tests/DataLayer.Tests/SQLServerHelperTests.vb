@@ -132,4 +132,16 @@ Public Class SQLServerHelperTests
         Assert.Equal("Carbondale", untouched.City)
     End Sub
 
+    <Fact>
+    Public Sub AZeroToNullFilterRenderedWithZeroRendersItsNewValueNextTime()
+        Dim mappings As New FieldMappings()
+        mappings.TableName = "Address"
+        mappings.Add(New FieldMapping("CountyId", "CountyId", False, "Int32", DataType.INT32, 0, FieldMapping.FieldTypeEnum.ftTranslateZeroToNull))
+        Dim filter As New Filter("CountyId", OperatorType.Equal, 0)
+
+        Assert.Contains("CountyId IS NULL", filter.ToString(mappings))
+        filter.Value = 7
+        Assert.Contains("CountyId = 7", filter.ToString(mappings))
+    End Sub
+
 End Class

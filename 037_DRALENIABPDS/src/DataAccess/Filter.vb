@@ -81,6 +81,7 @@ Namespace DataAccess
         Public Overloads Function ToString(ByVal mappings As FieldMappings) As String
             Dim AttributeBuilder As New StringBuilder
             Dim fm As FieldMapping
+            Dim savedOperator As OperatorType = Me.mOperator
 
             If (mappings IsNot Nothing) Then
                 fm = mappings.Item(mAttribute)
@@ -190,6 +191,7 @@ Namespace DataAccess
             End If
 
             fm = Nothing
+            Me.mOperator = savedOperator
 
             'Return the current filter expression
             Return AttributeBuilder.ToString
