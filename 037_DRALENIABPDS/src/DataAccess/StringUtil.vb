@@ -95,7 +95,7 @@ Namespace DataAccess
                 strB.Append("'")
             ElseIf TypeOf (obj) Is DateTime Then
                 strB.Append("'")
-                strB.Append(CType(obj, DateTime).ToShortDateString)
+                strB.Append(CType(obj, DateTime).ToString("yyyy-MM-dd'T'HH:mm:ss.fff", System.Globalization.CultureInfo.InvariantCulture))
                 strB.Append("'")
             ElseIf TypeOf (obj) Is Token Then
                 strB.Append(obj.Value)
