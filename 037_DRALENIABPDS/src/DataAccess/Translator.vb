@@ -411,7 +411,7 @@ Public Class Translator
                 ' Control characters and anything whose Asc value is above 127 become a decimal
                 ' reference; an Asc value of 233 gives "&#233;".
                 Case Is < 32, Is > 127
-                    sHTML = "&#" & Asc(Mid(Text, i, 1)) & ";"
+                    sHTML = "&#" & AscW(Mid(Text, i, 1)) & ";"
             End Select
             ' replace character in string
             ' if it is a reserved/unicode
@@ -940,7 +940,7 @@ EndOfWhile:
                         sval = New String(val)
                     End If
                     _return.Append("""")
-                    _return.Append(sval.Trim())
+                    _return.Append(sval.Trim().Replace("""", """"""))
                     _return.Append("""")
                     _return.Append(",")
                 End If
