@@ -251,6 +251,7 @@ Partial Public Class ExcelFNS798
 
                     'Month Closed 
                     CellAddress = Page1CellMonthClosed & FiscalMonth
+                    .Range(CellAddress).Select()
                     ' Both dates are the first of a month, so this compares whole months. With the
                     ' example above and FiscalYear 2020, October 2019 to February 2020 get Y and
                     ' March to September 2020 get N.
