@@ -195,6 +195,12 @@ Public Class ExcelFundBudget
             End If
         Catch ex As Exception
             ' Clean up anything
+            Try
+                mExcelApplication.DisplayAlerts = False
+                mExcelApplication.Workbooks.Close()
+                mExcelApplication.Quit()
+            Catch
+            End Try
             Throw ex
         Finally
             '  Clean up memory and release objects
