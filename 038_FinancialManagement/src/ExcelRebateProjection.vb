@@ -108,6 +108,7 @@ Public Class ExcelRebateProjection
             BuildXLS()
 
         Catch ex As System.Exception
+            ReleaseExcel()
             Throw (ex)
 
         Finally
@@ -202,10 +203,24 @@ Public Class ExcelRebateProjection
 
             ' Excel is started when this object is created and released here, so each instance
             ' builds only one spreadsheet.
+            ReleaseExcel()
             mExcelApplication = Nothing
 
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Closes the workbooks and quits Excel unless the spreadsheet was shown to the user.
+    ''' </summary>
+    Private Sub ReleaseExcel()
+        If mExcelApplication Is Nothing Then Return
+        If Not mExcelApplication.Visible Then
+            mExcelApplication.DisplayAlerts = False
+            mExcelApplication.Workbooks.Close()
+            mExcelApplication.Quit()
+        End If
+        mExcelApplication = Nothing
     End Sub
 
 
@@ -389,8 +404,8 @@ Public Class ExcelRebateProjection
             strSQL.Append("  AND FDI.BASEFOODCATEGORYID = " & "'" & Replace(mBaseFoodCategoryId, "'", "''") & "'" & vbCrLf)
 
             ' PYR 1694 Add B&I changes ' check for Infant Formula
+            strSQL.Append("   AND F.FOODITEMID = FII.FOODITEMID" & vbCrLf)
             If mBaseFoodCategoryId = "A" Then
-                strSQL.Append("   AND F.FOODITEMID = FII.FOODITEMID" & vbCrLf)
                 strSQL.Append("   AND F.BASEFOODCATEGORYID = " & "'" & Replace(mBaseFoodCategoryId, "'", "''") & "'" & vbCrLf)
             End If
             strSQL.Append("  AND PGFI.PEERGROUP = FI.PEERGROUP" & vbCrLf)
@@ -400,7 +415,11 @@ Public Class ExcelRebateProjection
             strSQL.Append("  AND PGH.MCHANGEDTTIME = PGFI.CHANGEDTTIME" & vbCrLf)
 
 
-            strSQL.Append("ORDER BY FF.SOURCECD, FIS.PARTICIPATIONDATE, FII.DISTRIBUTIONITEMID" & vbCrLf)
+            If mBaseFoodCategoryId = "A" Then
+                strSQL.Append("ORDER BY FF.SOURCECD, FIS.PARTICIPATIONDATE, FII.DISTRIBUTIONITEMID" & vbCrLf)
+            Else
+                strSQL.Append("ORDER BY FIS.PARTICIPATIONDATE, FII.DISTRIBUTIONITEMID" & vbCrLf)
+            End If
 
             ServiceInstance.FinancialServices().InsertDataIntoTable(strSQL.ToString)
 
@@ -938,7 +957,7 @@ Public Class ExcelRebateProjection
 
         Try
 
-            If mTempFoodDistTable.Length > 0 Then
+            If Len(mTempFoodDistTable) > 0 Then
                 strSQL = "if exists (select * from dbo.sysobjects "
                 strSQL += "where id = object_id(N'[dbo].[" & mTempFoodDistTable & "]') "
                 strSQL += "and OBJECTPROPERTY(id, N'IsUserTable') = 1) "
@@ -947,7 +966,7 @@ Public Class ExcelRebateProjection
                 ServiceInstance.FinancialServices().DropTable(strSQL)
             End If
 
-            If mTempRebateTable.Length > 0 Then
+            If Len(mTempRebateTable) > 0 Then
                 strSQL = "if exists (select * from dbo.sysobjects "
                 strSQL += "where id = object_id(N'[dbo].[" & mTempRebateTable & "]') "
                 strSQL += "and OBJECTPROPERTY(id, N'IsUserTable') = 1) "

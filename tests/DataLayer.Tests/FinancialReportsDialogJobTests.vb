@@ -48,6 +48,25 @@ Public Class FinancialReportsDialogJobTests
     End Sub
 
     ''' <summary>
+    ''' Fm4 Rebate Projection for a category other than infant formula: a paid milk check (ten gallons, paid 37.00 at peer
+    ''' group 1's 3.70 a gallon) is listed once with its own food item, and the workbook is written.
+    ''' </summary>
+    <Fact>
+    Public Sub TheRebateProjectionWorkbookOfANonFormulaCategoryHoldsTheMonthsPaidMilk()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, ISSUEDDATE, PARTICIPATIONDATE, COMPLIANCEBUY) VALUES (9811, '2025-03-01', '202503', 'N')")
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, DELIVERYSYSTEMTYPE, PROGRAMCODE, PAIDAMT, PAIDDATE, PEERGROUP) VALUES (98111, 9811, '9811001', 'C', '0', 37, '2025-03-10', 1)")
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID, FOODITEMID, ITEMQUANTITY) VALUES (98111, 201, 101, 10)")
+        central.ExecuteNonQuery("INSERT INTO PEERGROUPFOODITEMHISTORY (PEERGROUP, DISTRIBUTIONITEMID, CHANGEDTTIME, AVERAGEPRICE, OVERRIDEPRICE) VALUES ('1', 201, '20240101 00:00:00', 3.7, 0)")
+
+        Dim workbook As String = WriteWorkbook(Sub() Call New ExcelRebateProjection().CreateSpreadSheet("202503", "1", 0, "Milk"))
+
+        Assert.Contains(">Milk, gallon<", workbook)
+        Assert.Contains(">37<", workbook)
+        Assert.DoesNotContain(">Cereal<", workbook)
+    End Sub
+
+    ''' <summary>
     ''' Fm4 Supplier Rebate Report, Save as Spreadsheet: in a state without EBT (the dialog hides its check/EBT choice) the
     ''' report takes the checks, and the workbook (statement 44444's template) of the supplier's month holds its product
     ''' and, summed from the month's totals, the rebate of the formula paid (three checks paid 48.00 at 16.00 a can: nine
