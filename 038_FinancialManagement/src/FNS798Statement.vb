@@ -144,7 +144,7 @@ Public Class FNS798Statement
 			' the previous calendar year.
 			Select Case CloseOutMon
 				Case 10
-					ExcelFNS798.StartDateCYMD = CloseOutYr & (ProcessControl.FederalStartMMDD - 200)
+					ExcelFNS798.StartDateCYMD = CloseOutYr & CStr(ProcessControl.FederalStartMMDD - 200).PadLeft(4, "0"c)
 					' The day before the first of the next month is the last day of this
 					' month, e.g. 29 for 202402.
 					tDay = DateSerial(CloseOutYr, CloseOutMon + 1, 1).AddDays(-1).ToString(StandardDateFormat)
@@ -157,7 +157,7 @@ Public Class FNS798Statement
 					ExcelFNS798.FiscalEndDateCYM = Mid(ExcelFNS798.FiscalEndDateCYMD, 1, 6)
 
 				Case 11
-					ExcelFNS798.StartDateCYMD = CloseOutYr & CStr(ProcessControl.FederalStartMMDD - 100)
+					ExcelFNS798.StartDateCYMD = CloseOutYr & CStr(ProcessControl.FederalStartMMDD - 100).PadLeft(4, "0"c)
 					tDay = DateSerial(CloseOutYr, CloseOutMon + 1, 1).AddDays(-1).ToString(StandardDateFormat)
 					ExcelFNS798.EndDateCYMD = CloseOutYr & (CloseOutMon) & DateAndTime.Day(CDate(tDay))
 
