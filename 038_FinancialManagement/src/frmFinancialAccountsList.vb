@@ -150,13 +150,13 @@ Public Class frmFinancialAccountsList
         Dim count As Integer = 0
 
         Try
-            For index = 0 To Me.dgFinancialAccountsList.VisibleRowCount - 1
+            For index = 0 To Me.mFinancialAccounts.Count - 1
                 If Me.dgFinancialAccountsList.IsSelected(index) Then
                     count += 1
                 End If
             Next index
 
-            ' True only when exactly one of rows 0 to VisibleRowCount - 1 is selected. No
+            ' True only when exactly one of the list's rows is selected. No
             ' selection and several selections both fail.
             Return (count = 1)
         Catch ex As Exception
