@@ -212,6 +212,8 @@ Public Class frmGenerateFoodObliExpenditureReport
                     ' clinic list is enabled.
                     .SelectedIndex = -1
                 End With
+            Else
+                Me.cboServiceSite.DataSource = Nothing
             End If
 
         Catch ex As Exception
