@@ -164,6 +164,8 @@ Public Class frmGenerateObliValueForOSFIsIssuedReport
                     .DisplayMember = "Name"
                     .SelectedIndex = -1
                 End With
+            Else
+                cboServiceSite.DataSource = Nothing
             End If
 
 
