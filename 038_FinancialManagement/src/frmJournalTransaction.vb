@@ -461,9 +461,9 @@ Public Class frmJournalTransaction
         End Try
     End Sub
     Private Sub frmJournalTransaction_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' KeyPreview is on, so Enter anywhere on the form runs the OK logic. EnterKey is a string
-        ' and is compared with the character code.
-        If Asc(e.KeyChar) = EnterKey Then
+        ' KeyPreview is on, so Enter anywhere on the form runs the OK logic, except in View mode.
+        ' EnterKey is a string and is compared with the character code.
+        If Asc(e.KeyChar) = EnterKey AndAlso mFormMode <> FormModeTypeEnum.View Then
             btnOK_Click(sender, e)
         End If
     End Sub
