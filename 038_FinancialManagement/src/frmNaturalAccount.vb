@@ -301,6 +301,7 @@ Public Class frmNaturalAccount
 
         Dim oTranslator As New Translator
         Dim xml As String
+        Dim originalXml As String = String.Empty
 
         Try
             'verify data entered
@@ -308,9 +309,11 @@ Public Class frmNaturalAccount
 
             If mFormMode = FormModeTypeEnum.Add Then
                 ' Only Add builds a new object. In Edit the caller's own instance is updated in
-                ' place and then refreshed from the service reply.
+                ' place and then refreshed from the service reply, or restored if the save fails.
                 mSelectedNaturalAccount = New NaturalAccount
                 mSelectedNaturalAccount.NaturalAccountCode = CInt(txtNaturalAccountCode.Text)
+            Else
+                oTranslator.toXML(mSelectedNaturalAccount, originalXml)
             End If
 
             With mSelectedNaturalAccount
@@ -338,6 +341,9 @@ Public Class frmNaturalAccount
             Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
+            If Not originalXml Is Nothing AndAlso originalXml.Length > 0 Then
+                oTranslator.fromXML(originalXml, mSelectedNaturalAccount)
+            End If
             Me.HandleException(ex, Me.Text)
         Finally
             oTranslator = Nothing
