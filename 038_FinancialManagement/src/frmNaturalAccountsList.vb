@@ -225,7 +225,7 @@ Public Class frmNaturalAccountsList
         Dim count As Integer = 0
 
         Try
-            For i = 0 To dgNaturalAccountList.VisibleRowCount - 1
+            For i = 0 To mNaturalAccounts.Count - 1
                 If dgNaturalAccountList.IsSelected(i) Then
                     count += 1
                 End If
