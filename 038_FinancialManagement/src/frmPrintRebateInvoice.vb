@@ -101,7 +101,7 @@ Public Class frmPrintRebateInvoice
                     If accountingPeriods(counter).Trim <> String.Empty Then
                         ' Entries shorter than seven characters are taken to lack the month's
                         ' leading zero, e.g. "3/2004" becomes "03/2004".
-                        If accountingPeriods(counter).Length <> 7 Then
+                        If accountingPeriods(counter).Trim.Length < 7 Then
                             cboAccountingPeriod.Items.Add("0" + accountingPeriods(counter).Trim)
                         Else
                             cboAccountingPeriod.Items.Add(accountingPeriods(counter).Trim)
@@ -136,11 +136,11 @@ Public Class frmPrintRebateInvoice
             End If
             If txtNumberOfNonBreastFedInfants.Text.Trim = String.Empty Then
                 rules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, resourceMgr.GetString(10032D).Replace("{Control Label}", lblNumberOfNonBrestFedInfants.Text), String.Empty, txtNumberOfNonBreastFedInfants.Tag))
-                Call txtNumberOfBreastFedInfants.Focus()
+                Call txtNumberOfNonBreastFedInfants.Focus()
             End If
             If txtExpressMailReference.Text.Trim = String.Empty Then
                 rules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, resourceMgr.GetString(10032D).Replace("{Control Label}", lblExpressMailReference.Text), String.Empty, txtExpressMailReference.Tag))
-                Call txtNumberOfBreastFedInfants.Focus()
+                Call txtExpressMailReference.Focus()
             End If
         Catch ex As Exception
             rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, ex.Message, String.Empty, String.Empty)
