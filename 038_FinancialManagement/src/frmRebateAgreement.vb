@@ -122,7 +122,7 @@ Public Class frmRebateAgreement
             txtContactSalutation.Text = String.Empty
             txtFirstName.Text = String.Empty
             txtLastName.Text = String.Empty
-            umeTelephone.Text = True
+            umeTelephone.Text = String.Empty
             umeFaxNumber.Text = String.Empty
             chkAllowMidTermRebateAdjustment.Checked = False
             btnSelectRebateProduct.Enabled = True
@@ -220,7 +220,7 @@ Public Class frmRebateAgreement
             If Me.FormMode = FormModeTypeEnum.Edit AndAlso Not (uccEffectiveDate.Value Is DBNull.Value) And Not (uccThrough.Value Is DBNull.Value) Then
                 lrebSchFilters = New Filters
                 For i = 0 To mRebateSchedules.Count - 1
-                    If (mRebateSchedules(i).AgreementId.Equals(mSelectedRebateAgreement.AgreementId) And mRebateSchedules(i).ScheduleId.Equals(mscheduleId)) AndAlso (mRebateSchedules(i).AdjustmentEffectiveDate < uccEffectiveDate.Value And mRebateSchedules(i).AdjustmentEffectiveDate > uccThrough.Value) Then
+                    If (mRebateSchedules(i).AgreementId.Equals(mSelectedRebateAgreement.AgreementId) And mRebateSchedules(i).ScheduleId.Equals(mscheduleId)) AndAlso (mRebateSchedules(i).AdjustmentEffectiveDate < uccEffectiveDate.Value Or mRebateSchedules(i).AdjustmentEffectiveDate > uccThrough.Value) Then
                         lRules.Add(New Rule(Rule.LevelTypeEnum.Entry, mResourceManager.GetString(10434), "", CType(uccEffectiveDate.Tag, String)))
                     End If
                 Next
@@ -319,9 +319,12 @@ Public Class frmRebateAgreement
             If Not (uccEffectiveDate.Value Is DBNull.Value) AndAlso uccEffectiveDate.Text.Trim.Length > 0 Then
                 ' A new agreement's effective date becomes its billed-as-of date. Add Rebate
                 ' Schedule stays disabled until that first schedule exists.
-                Dim i As Integer = cboRebateBilledAsOf.Items.Count
                 Dim d As Date = CType(uccEffectiveDate.Value, Date)
-                cboRebateBilledAsOf.Items.Insert(i, d.ToShortDateString)
+                Dim i As Integer = cboRebateBilledAsOf.Items.IndexOf(d.ToShortDateString)
+                If i < 0 Then
+                    i = cboRebateBilledAsOf.Items.Count
+                    cboRebateBilledAsOf.Items.Insert(i, d.ToShortDateString)
+                End If
                 cboRebateBilledAsOf.SelectedIndex = i
                 btnAddRebateSchedule.Enabled = False
             End If
@@ -481,6 +484,7 @@ Public Class frmRebateAgreement
                 mTranslator.fromXML(ServiceAgents.ServiceInstance.FinancialServices.GetRebateManufacturerProducts(mRebateScheduleInfo.RebateAgreementItems(j).SupplierId, mSelectedRebateAgreement.BaseFoodCategoryId), lRebateManufacturerProducts)
                 For Each lmRebMProduct In lRebateManufacturerProducts
                     If lmRebMProduct.ProductId.Equals(mRebateScheduleInfo.RebateAgreementItems(j).ProductId) Then
+                        lUom = String.Empty
                         For K = 0 To lDictionaryListItems.Count - 1
                             If lmRebMProduct.UOMCode.Equals(lDictionaryListItems(K).ExternalID) Then
                                 lUom = lDictionaryListItems.Item(K).Description.ToUpper
@@ -503,6 +507,7 @@ Public Class frmRebateAgreement
                         Dim tndrx As Integer
                         For tndrx = 0 To lRebateAgreementItemRxs.Count - 1
                             Dim m As Integer
+                            tndrxn = Nothing
                             For m = 0 To mFoodDistributionItems.Count - 1
                                 If mFoodDistributionItems(m).DistributionItemId.Equals(lRebateAgreementItemRxs(tndrx).DistributionItemId) Then
                                     tndrxn = New TreeNode(lRebateAgreementItemRxs(tndrx).DistributionItemId.ToString + " " + mFoodDistributionItems(m).Description.ToString)
