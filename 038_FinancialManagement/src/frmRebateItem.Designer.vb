@@ -225,6 +225,7 @@ Partial Class frmRebateItem
         Me.umeRebatePerUnitAmount.Name = "umeRebatePerUnitAmount"
         Me.umeRebatePerUnitAmount.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
         Me.umeRebatePerUnitAmount.Size = New System.Drawing.Size(72, 20)
+        Me.umeRebatePerUnitAmount.Tag = "Rebate Per Unit Amount"
         Me.umeRebatePerUnitAmount.TabIndex = 0
         '
         'frmRebateItem

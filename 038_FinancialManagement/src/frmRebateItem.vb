@@ -207,7 +207,7 @@ Public Class frmRebateItem
             ' The currency mask can leave a bare "$" when nothing is typed, so that counts as
             ' empty too.
             If Me.umeRebatePerUnitAmount.Text.Trim = "" Or umeRebatePerUnitAmount.Text.Trim = "$" Then
-                verifyCheck.Add(Rule.LevelTypeEnum.Error, "An entry is required for Rebate Per Unit Amount.", "", CStr(lstRelatedtoSelectedRebateProduct.Tag))
+                verifyCheck.Add(Rule.LevelTypeEnum.Error, "An entry is required for Rebate Per Unit Amount.", "", CStr(umeRebatePerUnitAmount.Tag))
             End If
         Catch ex As Exception
             verifyCheck.Add(Rule.LevelTypeEnum.Error, ex.Message, "", "")
