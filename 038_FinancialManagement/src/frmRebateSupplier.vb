@@ -370,10 +370,10 @@ Public Class frmRebateSupplier
                 End If
             ElseIf mFormMode = WIC.Windows.Common.FormModeTypeEnum.Edit Then
                 If RebateSupplierInfo.RebateAgreements.Count > 0 Then
-                    If Not RebateSupplierInfo.RebateSupplier.ContactFirstName.Equals(txtFirstName.Text.Trim) And _
-                       Not RebateSupplierInfo.RebateSupplier.City.Equals(txtCity.Text.Trim) And _
-                       Not RebateSupplierInfo.RebateSupplier.ZipCode.Equals(umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw)) And _
-                       Not RebateSupplierInfo.RebateSupplier.Telephone.Equals(umeTelephone.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw)) And _
+                    If Not RebateSupplierInfo.RebateSupplier.ContactFirstName.Equals(txtFirstName.Text.Trim) Or _
+                       Not RebateSupplierInfo.RebateSupplier.City.Equals(txtCity.Text.Trim) Or _
+                       Not RebateSupplierInfo.RebateSupplier.ZipCode.Equals(umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw)) Or _
+                       Not RebateSupplierInfo.RebateSupplier.Telephone.Equals(umeTelephone.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw)) Or _
                        Not RebateSupplierInfo.RebateSupplier.Address1.Equals(txtBillingAddress.Text.Trim) Then
                         lblnIsCOntactChanged = True
                     End If
@@ -426,7 +426,9 @@ Public Class frmRebateSupplier
                                     ' index 0, so the contact changes are copied into that
                                     ' agreement only.
                                     RebateSupplierInfo.RebateAgreements.Sort(AgreementIdColumnName, DRALENIA.BPDS.DataAccess.SortDirection.Descending)
-                                    With RebateSupplierInfo.RebateAgreements(0)
+                                    Dim lLatestAgreement As RebateAgreement = RebateSupplierInfo.RebateAgreements(0)
+                                    DisplayAgreements()
+                                    With lLatestAgreement
                                         .ContactFirstName = txtFirstName.Text
                                         .BillToAddress1 = txtBillingAddress.Text
                                         .BillToCity = txtCity.Text
@@ -437,9 +439,9 @@ Public Class frmRebateSupplier
 
                                     ' The agreement is verified before it is serialized. A failure
                                     ' throws, and neither the agreement nor the supplier is saved.
-                                    RebateSupplierInfo.RebateAgreements(0).Verify()
+                                    lLatestAgreement.Verify()
                                     lXmlString = String.Empty
-                                    translator.toXML(RebateSupplierInfo.RebateAgreements(0), lXmlString)
+                                    translator.toXML(lLatestAgreement, lXmlString)
                                     WIC.ServiceAgents.ServiceInstance.FinancialServices.SaveRebateAgreement(lXmlString)
                                 End If
                             End If
