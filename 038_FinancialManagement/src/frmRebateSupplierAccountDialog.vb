@@ -292,7 +292,7 @@ Public Class frmRebateSupplierAccountDialog
         currentCell = Me.dgAccountTransaction.CurrentCell
         ' Callers test VisibleRowCount > 0 first. With no rows the action does nothing and no
         ' message is shown.
-        If currentCell.RowNumber < 0 Or Me.dgAccountTransaction.CurrentCell.RowNumber > Me.dgAccountTransaction.VisibleRowCount Then
+        If currentCell.RowNumber < 0 Or Me.dgAccountTransaction.CurrentCell.RowNumber >= mRebateAccountTransactions.Count Then
             mBrokenRules.Add(New Rule(Rule.LevelTypeEnum.Information, message, String.Empty, CType(Me.dgAccountTransaction.Tag, String)))
             Throw New FormVerificationException(mBrokenRules)
         End If
@@ -541,6 +541,7 @@ Public Class frmRebateSupplierAccountDialog
 
                         frmInvoiceItemDetailDialog = New frmInvoiceItemDetailDialog(rebateAccountTransaction.InvoiceId)
                         frmInvoiceItemDetailDialog.ShowDialog()
+                        frmInvoiceItemDetailDialog.Dispose()
 
                     Else
 
@@ -588,6 +589,7 @@ Public Class frmRebateSupplierAccountDialog
                         frmReprintRebateInvoice.SupplierId = mSelectedRebateSupplierListItem.SupplierId
                         frmReprintRebateInvoice.InvoiceId = rebateAccountTransaction.InvoiceId
                         frmReprintRebateInvoice.ShowDialog()
+                        frmReprintRebateInvoice.Dispose()
 
                     Else
 
@@ -625,6 +627,7 @@ Public Class frmRebateSupplierAccountDialog
                 frmPrintRebateInvoice = New frmPrintRebateInvoice()
                 frmPrintRebateInvoice.SupplierId = mSelectedRebateSupplierListItem.SupplierId
                 frmPrintRebateInvoice.ShowDialog()
+                frmPrintRebateInvoice.Dispose()
             Else
                 MsgBox(mResourceManager.GetString(5001).Replace("#MSG#", "generate invoice."), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
             End If
