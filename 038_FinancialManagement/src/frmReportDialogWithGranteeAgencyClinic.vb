@@ -560,7 +560,7 @@ Public Class frmReportDialogWithGranteeAgencyClinic
                 mReportCCYM = SelectedYear.ToString + "0" + SelectedMonth.ToString
             End If
             mFederalStartCCYM = WIC.Common.Utilities.DetermineFedStartCCYYMM(msFedStartDate, mReportCCYM)
-            mProcessControlCurrentCCYM = Year(mProcssControlCurrentDate).ToString + Month(mProcssControlCurrentDate).ToString
+            mProcessControlCurrentCCYM = Year(mProcssControlCurrentDate).ToString + Month(mProcssControlCurrentDate).ToString.PadLeft(2, "0"c)
             If radClinic.Checked Then
 
                 mReportBy = 0
@@ -671,7 +671,7 @@ Public Class frmReportDialogWithGranteeAgencyClinic
                 cboAgency.SelectedIndex = -1
             End If
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             AddHandler cboAgency.SelectedIndexChanged, AddressOf cboAgency_SelectedIndexChanged
             agencies = Nothing
@@ -716,7 +716,7 @@ Public Class frmReportDialogWithGranteeAgencyClinic
             End If
             cboAgency.SelectedIndex = -1
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             AddHandler cboAgency.SelectedIndexChanged, AddressOf cboAgency_SelectedIndexChanged
             agencies = Nothing
@@ -741,13 +741,13 @@ Public Class frmReportDialogWithGranteeAgencyClinic
             Else
                 LoadAgency()
             End If
-            If mClinicId.Length > 0 Then
-                cboClinic.SelectedValue = mClinicId
-            End If
             ' Presets from the caller are applied only after the lists are bound. Selecting an
             ' agency here also runs its handler, which fills the clinic list for that agency.
             If mAgencyId.Length > 0 Then
                 cboAgency.SelectedValue = mAgencyId
+            End If
+            If mClinicId.Length > 0 Then
+                cboClinic.SelectedValue = mClinicId
             End If
             ' Setting radClinic.Checked in code does not raise Click, so the report type for the
             ' default scope is set here.
@@ -818,7 +818,8 @@ Public Class frmReportDialogWithGranteeAgencyClinic
                 rules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResourceManager.GetString(10041).Replace("{Control Label}", Me.lblYear.Text), "", nudYear.Tag))
             End If
             ' Required fields by scope: clinic needs clinic and agency, and agency needs agency.
-            ' When grantees are enabled, clinic, agency and grantee scopes also need a grantee.
+            ' When grantees are enabled for a grantee report, clinic, agency and grantee scopes
+            ' also need a grantee.
             ' State and All need no selection.
             If radClinic.Checked = True And cboClinic.SelectedIndex = -1 Then
 
@@ -829,7 +830,7 @@ Public Class frmReportDialogWithGranteeAgencyClinic
                     rules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResourceManager.GetString(10041).Replace("{Control Label}", "Agency"), "", cboAgency.Tag))
                 End If
             End If
-            If BusinessRules.GetIncludeGranteesEnabled() = True Then
+            If BusinessRules.GetIncludeGranteesEnabled() = True AndAlso IsGranteeReport Then
                 If radClinic.Checked = True OrElse radAgency.Checked = True OrElse radGrantee.Checked = True Then
                     If cboGrantee.SelectedIndex = -1 Then
                         rules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResourceManager.GetString(10041).Replace("{Control Label}", "Grantee"), "", cboGrantee.Tag))
@@ -889,7 +890,7 @@ Public Class frmReportDialogWithGranteeAgencyClinic
                 cboGrantee.SelectedIndex = -1
             End If
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             AddHandler cboGrantee.SelectedIndexChanged, AddressOf cboGrantee_SelectedIndexChanged
             grantee = Nothing
