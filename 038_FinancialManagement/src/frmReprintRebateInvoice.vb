@@ -133,6 +133,8 @@ Partial Public Class frmReprintRebateInvoice
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
 
