@@ -327,6 +327,8 @@ Partial Public Class frmUpdateFund
 
             If umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim.Length = 0 Then
                 brokenRules.Add(Rule.LevelTypeEnum.Error, objResManager.GetString(10032D).Replace("{Control Label}", lblZIP.Text), "", CType(umeZip.Tag, String))
+            ElseIf umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim.Length < ZipCodeLength - 4 Then
+                brokenRules.Add(Rule.LevelTypeEnum.Error, objResManager.GetString(10202D).Replace("{control label}", lblZIP.Text), "", CType(umeZip.Tag, String))
             ElseIf umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim.Length > ZipCodeLength - 4 Then
                 ' This checks that a started +4 part is complete. Length - 6 drops the five
                 ' leading digits and the dash. For a Text of "12345-67" it takes "67" (length
@@ -380,7 +382,7 @@ Partial Public Class frmUpdateFund
 
             If mFormMode = WIC.Windows.Common.FormModeTypeEnum.Edit Then
                 If (Not cboFiscalYearType.SelectedValue.Equals(mSelectedFund.FiscalYearType) AndAlso WIC.ServiceAgents.ServiceInstance.FinancialServices.IsJournalEntriesExistsForFund(CInt(txtFundId.Text.ToString))) Then
-                    brokenRules.Add(Rule.LevelTypeEnum.Error, objResManager.GetString(10406D), "", CType(cboFundType.Tag, String))
+                    brokenRules.Add(Rule.LevelTypeEnum.Error, objResManager.GetString(10406D), "", CType(cboFiscalYearType.Tag, String))
                 End If
             End If
 
@@ -448,10 +450,11 @@ Partial Public Class frmUpdateFund
                 btnCancel.Visible = True
                 SetControlValues()
             End If
-            Me.Cursor = Cursors.Default
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
