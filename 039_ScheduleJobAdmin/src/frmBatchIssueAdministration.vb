@@ -244,7 +244,7 @@ Partial Public Class frmBatchIssueAdministration
         Dim mTranslator As New Translator
         Dim xmlResult As String
         Dim mResourceManager As New ResourceManager
-        Dim frmViewLog As WIC.Windows.Common.frmViewLog
+        Dim frmViewLog As WIC.Windows.Common.frmViewLog = Nothing
 
         Try
             ' Verify throws if any rule is broken, which skips every action below. HandleException
@@ -282,6 +282,7 @@ Partial Public Class frmBatchIssueAdministration
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
+            If frmViewLog IsNot Nothing Then frmViewLog.Dispose()
             Me.Cursor = Cursors.Default
         End Try
     End Sub
