@@ -219,20 +219,21 @@ Public Class frmEODAdministration
                 ServicesInstance.BatchProcessService().SaveScheduledJobControl("WICEOD", False, False)
             End If
             If rdoViewLog.Checked Then
-                Dim frmViewLog As New WIC.Windows.Common.frmViewLog
-                Dim logMessages As New WIC.BatchProcess.BatchProcessLogMessages
-                ' The dates sent here have passed DateValidation: both are set, neither is after
-                ' today, and start is not after end.
-                xmlString = ServicesInstance.BatchProcessService().GetBatchProcessLogMessages("WICEOD", CtlDateRange.StartDate, CtlDateRange.EndDate)
-                translator.fromXML(xmlString, logMessages)
-                If logMessages.Count > 0 Then
-                    frmViewLog.TextToDisplay = logMessages.GetFormattedLogMessage().ToString()
-                Else
-                    frmViewLog.TextToDisplay = resourceManager.GetString(20043)
-                End If
-                frmViewLog.Text = LogTitle
-                frmViewLog.CallingModule = WIC.Common.CallingModuleTypeEnum.ScheduleJobAdmin
-                frmViewLog.ShowDialog()
+                Using frmViewLog As New WIC.Windows.Common.frmViewLog
+                    Dim logMessages As New WIC.BatchProcess.BatchProcessLogMessages
+                    ' The dates sent here have passed DateValidation: both are set, neither is after
+                    ' today, and start is not after end.
+                    xmlString = ServicesInstance.BatchProcessService().GetBatchProcessLogMessages("WICEOD", CtlDateRange.StartDate, CtlDateRange.EndDate)
+                    translator.fromXML(xmlString, logMessages)
+                    If logMessages.Count > 0 Then
+                        frmViewLog.TextToDisplay = logMessages.GetFormattedLogMessage().ToString()
+                    Else
+                        frmViewLog.TextToDisplay = resourceManager.GetString(20043)
+                    End If
+                    frmViewLog.Text = LogTitle
+                    frmViewLog.CallingModule = WIC.Common.CallingModuleTypeEnum.ScheduleJobAdmin
+                    frmViewLog.ShowDialog()
+                End Using
             End If
             If rdoPurgeLog.Checked Then
                 ServicesInstance.BatchProcessService().PurgeBatchProcessLogMessages("WICEOD", CtlDateRange.StartDate, CtlDateRange.EndDate)
