@@ -231,6 +231,8 @@ Private Sub AddToSchedule()
           Else
             ServicesInstance.BatchProcessService.SaveBatchProcessLogMessage(LogOptionalRestartCancel, EOMProcessID)
           End If
+        Else 'Schedule next month end.
+          VerifyAndUpdateSchedule(False, mProcessControl.NextMonthEndDate, False)
         End If
       End If
     Else
@@ -328,6 +330,8 @@ Private Sub VerifyAndUpdateSchedule(ByVal restart As Boolean, ByVal Rundate As D
     End If
   Catch ex As Exception
     Throw ex
+  Finally
+    EOMCheckList.Dispose()
   End Try
 End Sub
 
@@ -427,7 +431,7 @@ Private Function VerifyBankReconFile(ByVal bankReconciliationStatus As BankRecon
     stream.WriteLine(Text)
 
     ValueText = FIPaid + FISPaid
-    Text = "= Calculate Sum Totals       " & Space(4) & IIf(Len(ValueText) < 13, Space(14 - Len(ValueText)) & ValueText, ValueText)
+    Text = "= Calculate Sum Totals       " & Space(4) & IIf(Len(ValueText) <= 13, Space(14 - Len(ValueText)) & ValueText, ValueText)
     stream.WriteLine(Text)
 
     ValueText = TotalPaid
