@@ -31,10 +31,11 @@ Partial Public Class frmFileManagement
             sCurrentlyExecuting = ServicesInstance.BatchProcessService.GetCurrentlyExecuting()
 
             oTranslator.fromXML(sCurrentlyExecuting, CType(oCurrentlyExecutingItems, Object))
-			' With no running entries, no DataSource is assigned, so SelectedIndex stays -1 and
+			' With no running entries, the DataSource is cleared, so SelectedIndex stays -1 and
 			' Apply skips the removal.
 			If CType(oCurrentlyExecutingItems, System.Collections.ArrayList).Count = 0 Then
 				With cboProcessID
+					.DataSource = Nothing
 					.BindingContext = New BindingContext()
 					.ValueMember = "None Available"
 					.DisplayMember = "(None Available)"
