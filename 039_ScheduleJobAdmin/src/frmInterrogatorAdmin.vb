@@ -178,6 +178,7 @@ Public Class frmInterrogatorAdmin
                 frmViewLog.Text = LogTitle
                 frmViewLog.CallingModule = WIC.Common.CallingModuleTypeEnum.ScheduleJobAdminApp
                 frmViewLog.ShowDialog()
+                frmViewLog.Dispose()
             End If
 
             If rdoPurgeLog.Checked Then
