@@ -56,10 +56,11 @@ Public Class FormManager
 
     Public Sub LaunchActionDatesForm()
         Try
-            Dim frm As New VendorList.frmActionDates(ResourceManager.Icons(ResourceManager.IconResourceLocatorTypeEnum.iActionDate), ResourceManager.GetString(ResourceManager.TextResourcesEnum.ActionDatesDlgCaption))
-            ' Modal, so this blocks until the dialog closes; any exception is reported through
-            ' HandleException with a caption naming this step.
-            frm.ShowDialog()
+            Using frm As New VendorList.frmActionDates(ResourceManager.Icons(ResourceManager.IconResourceLocatorTypeEnum.iActionDate), ResourceManager.GetString(ResourceManager.TextResourcesEnum.ActionDatesDlgCaption))
+                ' Modal, so this blocks until the dialog closes; any exception is reported through
+                ' HandleException with a caption naming this step.
+                frm.ShowDialog()
+            End Using
         Catch ex As Exception
             RaiseEvent HandleException(ex, "launching the ActionDates Window")
         End Try
