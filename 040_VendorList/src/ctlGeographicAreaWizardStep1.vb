@@ -71,10 +71,10 @@ Public Class ctlGeographicAreaWizardStep1
                 dgvGeographicAreas.Enabled = True
                 dgvGeographicAreas.Visible = True
                 grpGeographicAreas.Enabled = True
-                If dgvGeographicAreas.RowCount > 0 Then
+                If dgvGeographicAreas.Rows.GetRowCount(DataGridViewElementStates.Visible) > 0 Then
                     ' Column 2 is Description, following the order in
                     ' ConfigureCustomAreasDataGrid; changing that order moves the starting cell.
-                    dgvGeographicAreas.CurrentCell = dgvGeographicAreas.Item(2, 0)
+                    dgvGeographicAreas.CurrentCell = dgvGeographicAreas.Item(2, dgvGeographicAreas.Rows.GetFirstRow(DataGridViewElementStates.Visible))
 
                 End If
                 ' The parent form must contain controls named "btnNext" and "btnBack" directly in
@@ -357,7 +357,9 @@ Public Class ctlGeographicAreaWizardStep1
                     ' the in-use check runs on every click.
                     dgvGeographicAreas.CommitEdit(DataGridViewDataErrorContexts.Commit)
 
-                    dgvGeographicAreas.CurrentRow.Cells(mdsVendorGeographicalAreas.CustomAreas.FlagColumn.ColumnName).Value = "U"
+                    If dgvGeographicAreas.CurrentRow.Cells(mdsVendorGeographicalAreas.CustomAreas.FlagColumn.ColumnName).Value = " " Then
+                        dgvGeographicAreas.CurrentRow.Cells(mdsVendorGeographicalAreas.CustomAreas.FlagColumn.ColumnName).Value = "U"
+                    End If
 
                     If dgvGeographicAreas.CurrentCell.Value = "N" Then
 
