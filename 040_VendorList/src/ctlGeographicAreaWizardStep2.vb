@@ -162,7 +162,7 @@ Public Class ctlGeographicAreaWizardStep2
 			Me.dgvSelectedVendors.Refresh()
 
 			' Enable Resize of Columns By User
-			Me.dgvAllVendors.AllowUserToResizeColumns = True
+			Me.dgvSelectedVendors.AllowUserToResizeColumns = True
 
 			' destroy
 			dtVendors = Nothing
