@@ -115,9 +115,9 @@ Public Class frmActionDates
                     ActionDateItem.Description = Wic.LocalCache.Dictionary.GetListItemDescription(Wic.LocalCache.Dictionary.DictionaryCategoryEnum.ACTION_DATE, CStr(ActionDateItem.EventFollowupId), False)
                 Next
 
-                'make sure number of items in cachedlist is equal to number of items in action date list
+                'make sure every item in cachedlist is in the action date list
                 'if there are any item in the cached list that is not in the action date list, then add it to the action date list
-                If mActionDates.Count <> cachedList.Count Then
+                If cachedList.Count <> 0 Then
                     For Each item As Wic.LocalCache.DictionaryListItem In cachedList
                         If (Not IsExternalIdFound(item.ExternalID)) Then
                             Dim newActionDate As New Wic.Vendor.ActionDate
@@ -332,10 +332,15 @@ Public Class frmActionDates
 
         Dim updateCollection As Wic.Vendor.ActionDates
         Dim xml As String
+        Dim oldDays As New List(Of Integer)
 
         Try
 
-            ' This updates mActionDates in memory even if the save below fails.
+            For Each item As Wic.Vendor.ActionDate In mActionDates
+                oldDays.Add(item.Days)
+            Next
+
+            ' This updates mActionDates in memory; the old values are put back if the save below fails.
             updateCollection = VerifyDataEdits()
 
             'only save data if there's anything to update
@@ -349,6 +354,9 @@ Public Class frmActionDates
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
+            For i As Integer = 0 To oldDays.Count - 1
+                mActionDates.Item(i).Days = oldDays(i)
+            Next
             HandleException(ex, Me.Text)
         Finally
             MyBase.Cursor = Cursors.Default
