@@ -196,7 +196,7 @@ Public Class frmGeographicAreaWizard
             End If
 
         Catch ex As Exception
-            HandleException(ex, Me.Text)
+            Throw
         End Try
 
     End Sub
@@ -231,9 +231,9 @@ Public Class frmGeographicAreaWizard
 
                 For Each row As DataGridViewRow In Me.mStep1Control.dgvGeographicAreas.Rows
 
-                    ' Displayed is true only for rows currently on screen, so only those rows are
-                    ' checked.
-                    If row.Displayed = True And row.IsNewRow = False Then
+                    ' Every existing row is checked, whether or not it is on screen; rows hidden
+                    ' as deleted are skipped.
+                    If row.Visible = True And row.IsNewRow = False Then
 
 
                         'Check for required values.
@@ -403,7 +403,7 @@ Public Class frmGeographicAreaWizard
                         If acctRow.ACTIVE = "Y" Then
                             Dim searchString As String
                             Dim found As Boolean = False
-                            If Me.mStep2Control.dgvSelectedVendors.RowCount > 1 Then
+                            If Me.mStep2Control.dgvSelectedVendors.RowCount > 1 AndAlso acctRow.NAME = Me.mStep2Control.lblSelectedArea.Text Then
                                 found = True
                             End If
                             Dim idx As Integer
