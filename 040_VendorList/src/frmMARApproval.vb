@@ -287,14 +287,14 @@ Public Class frmMARApproval
         HelpProvider1.SetHelpKeyword(Me, "21400")
 
         Try
-            ' If Initialize throws, mInitialLoad stays True and the peer group and subcategory
-            ' handlers keep skipping their filtering.
+            ' mInitialLoad is cleared in Finally, so the combo handlers filter again even if
+            ' Initialize throws.
             mInitialLoad = True
             Initialize()
-            mInitialLoad = False
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
+            mInitialLoad = False
             Me.Cursor = Cursors.Default
         End Try
     End Sub
@@ -316,12 +316,13 @@ Public Class frmMARApproval
 
             ' Check to see if changes were made and inform user to save.
             If mEBTMARApproval.DataSet.HasChanges() Then
-                ' e.Cancel is never set, so the form closes whatever the answer and even when the
-                ' save fails.
+                ' Closing is cancelled only when the save fails, so the edits stay on screen.
                 Response = MsgBox("Do you want to save your changes?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Me.Text)
                 If Response = MsgBoxResult.Yes Then
                     Me.Cursor = Cursors.WaitCursor
+                    e.Cancel = True
                     SaveDatasetChanges()
+                    e.Cancel = False
                 End If
             End If
         Catch ex As Exception
