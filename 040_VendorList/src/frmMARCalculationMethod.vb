@@ -110,9 +110,6 @@ Public Class frmMARCalculationMethod
     End Sub
 
     Private Sub SaveProductMARCalcMethods()
-        ' The flag is cleared before the save, so closing the form after a failed save does not
-        ' prompt again.
-        mChangesToSave = False
         Dim xml As String
         Dim rcvd As String
         Dim d As New WIC.Common.DataSetTranslator
@@ -120,6 +117,7 @@ Public Class frmMARCalculationMethod
 
         If Me.mProductData IsNot Nothing Then
             Dim tempDataSet As New List(Of String)
+            Dim saveData As WIC.FoodInstruments.dsEBTMARCalculationMethod = CType(Me.mProductData.Copy(), WIC.FoodInstruments.dsEBTMARCalculationMethod)
             Dim deletedRow As WIC.FoodInstruments.dsEBTMARCalculationMethod.MARCalculationMethodRow
             Dim upcRow As WIC.FoodInstruments.dsEBTMARCalculationMethod.MARCalculationMethodRow
             ' UPCs are collected first and removed in a second loop, because removing rows inside
@@ -132,16 +130,17 @@ Public Class frmMARCalculationMethod
                 End If
             Next
             For Each UPC As String In tempDataSet
-                deletedRow = Me.mProductData.MARCalculationMethod.FindByUPCCD(UPC)
+                deletedRow = saveData.MARCalculationMethod.FindByUPCCD(UPC)
                 ' Rows.Remove takes the rows out of the table outright, so only rows flagged "U"
                 ' go into the XML.
-                Me.mProductData.MARCalculationMethod.Rows.Remove(deletedRow)
+                saveData.MARCalculationMethod.Rows.Remove(deletedRow)
             Next
 
             'Save the changes
-            xml = WIC.Common.Utilities.FromObjectToXML(Me.mProductData)
+            xml = WIC.Common.Utilities.FromObjectToXML(saveData)
             rcvd = WIC.ServiceAgents.ServiceInstance.FoodInstrumentServices.SaveMARCalculationMethods(xml)
             d.CheckForException(rcvd)
+            mChangesToSave = False
             'Re-Load and fill the grids with the returned dataset from the SaveMARCalculationMethods call
             If rcvd <> String.Empty Then
                 strReader = New System.IO.StringReader(rcvd)
@@ -296,9 +295,14 @@ Public Class frmMARCalculationMethod
 
     Private Sub frmMARCalculationMethod_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If mChangesToSave Then
-            ' Answering No closes without saving. There is no choice that keeps the form open.
+            ' Answering No closes without saving. A failed save keeps the form open.
             If MsgBox("Do you want to save your changes?", CType((MsgBoxStyle.Question + MsgBoxStyle.YesNo), MsgBoxStyle), "MAR Calculation Method") = MsgBoxResult.Yes Then
-                SaveProductMARCalcMethods()
+                Try
+                    SaveProductMARCalcMethods()
+                Catch ex As Exception
+                    HandleException(ex, Me.Text)
+                    e.Cancel = True
+                End Try
             End If
         End If
     End Sub
