@@ -518,8 +518,8 @@ Public Class frmMAROverride
         If Me.dgvMAROverride.CurrentCell.ColumnIndex = Me.dgvMAROverride.Columns("CurrentMAR").Index Then
             ' Recorded on entry, before any edit, so CellValidating compares the new price with
             ' the value the cell held when entered.
-            mSelectedMARValue = CDbl(Me.dgvMAROverride.CurrentCell.Value)
-            mTestSelectedMARValue = True
+            mTestSelectedMARValue = Not IsDBNull(Me.dgvMAROverride.CurrentCell.Value)
+            If mTestSelectedMARValue Then mSelectedMARValue = CDbl(Me.dgvMAROverride.CurrentCell.Value)
         End If
 
     End Sub
@@ -530,6 +530,7 @@ Public Class frmMAROverride
             If Me.dgvMAROverride.CurrentCell.ColumnIndex = Me.dgvMAROverride.Columns("CurrentMAR").Index Then
                 ' The editing control is reused for other text columns, so the key filter is
                 ' detached when any other column is edited.
+                RemoveHandler e.Control.KeyPress, AddressOf CheckCell
                 AddHandler e.Control.KeyPress, AddressOf CheckCell
             Else
                 RemoveHandler e.Control.KeyPress, AddressOf CheckCell
@@ -585,6 +586,7 @@ Public Class frmMAROverride
         ' The row is found by peer group and UPC rather than by position, because the grid shows a
         ' filtered and sortable view of the dataset. CLng throws if the UPC is not numeric.
         mMAROverride.UpdateMARRow(pg, CLng(upc), newMAR)
+        mChangesToSave = True
 
     End Sub
 
