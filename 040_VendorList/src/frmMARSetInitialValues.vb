@@ -150,9 +150,14 @@ Public Class frmMARSetInitialValues
         ' Save being enabled is the only record of unsaved entries; SetSaveButtonStatus sets it.
         If btnSave.Enabled Then
             If MsgBox("Do you want to save your changes?", MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.Yes Then
-                AddMissingMarValues(mMARCats.DataSet)
-                btnSave.Enabled = False
-                MsgBox("Changes saved.", MsgBoxStyle.OkOnly, Me.Text)
+                Try
+                    AddMissingMarValues(mMARCats.DataSet)
+                    btnSave.Enabled = False
+                    MsgBox("Changes saved.", MsgBoxStyle.OkOnly, Me.Text)
+                Catch ex As Exception
+                    HandleException(ex, Me.Text)
+                    e.Cancel = True
+                End Try
             End If
         End If
 
