@@ -134,7 +134,7 @@ Public Class frmMaintainClosingTriggerEvents
                     ' everything after it unrun and the dialog open.
                     Validation()
 
-                    dsActivities.Tables.Add(dtActivities)
+                    If dtActivities.DataSet Is Nothing Then dsActivities.Tables.Add(dtActivities)
 
                     WIC.ServiceAgents.ServiceInstance.VendorServices().SaveClosingFollowupActivity(dsActivities)
 
