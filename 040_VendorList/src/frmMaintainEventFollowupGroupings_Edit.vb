@@ -343,7 +343,7 @@ Public Class frmMaintainEventFollowupGroupings_Edit
     End Sub
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
         Try
-            If Mode = FormModeTypeEnum.DeleteOnly OrElse Mode = FormModeTypeEnum.ReadWrite Then
+            If Mode = FormModeTypeEnum.DeleteOnly Then
                 Dim message As String = String.Format(mResourceManager.GetString(5109D), "manage", "event and follow-up groupings")
                 RaiseBusinessException(Rule.LevelTypeEnum.Error, message, "", "")
 
