@@ -419,11 +419,13 @@ Public Class frmMaintainZone
             Else
                 ' An inactive zone gets a placeholder row with vendor ID "XXXX" and no real
                 ' vendor, so the save still carries the zone even when no vendors are selected.
-                drowSelectedVendor = CType(mdsSelectedVendors.VendorZone.NewRow, dsVendorZone.VendorZoneRow)
-                drowSelectedVendor.ZoneId = mSelectedZoneId
-                drowSelectedVendor.VendorId = "XXXX"
+                If mdsSelectedVendors.VendorZone.FindByVendorId("XXXX") Is Nothing Then
+                    drowSelectedVendor = CType(mdsSelectedVendors.VendorZone.NewRow, dsVendorZone.VendorZoneRow)
+                    drowSelectedVendor.ZoneId = mSelectedZoneId
+                    drowSelectedVendor.VendorId = "XXXX"
 
-                mdsSelectedVendors.VendorZone.AddVendorZoneRow(drowSelectedVendor)
+                    mdsSelectedVendors.VendorZone.AddVendorZoneRow(drowSelectedVendor)
+                End If
             End If
 
             ' The zone name, corporate parent and active flag travel on every vendor row, so each
