@@ -104,6 +104,9 @@ Public Class frmManageOnlineAppParams
 
             ' Old dynamic controls are cleared so that the lookups by name find only the controls
             ' built for the newly selected page.
+            DisposeChildControls(pnlRequiredInformation)
+            DisposeChildControls(pnlOptionalInformation)
+            DisposeChildControls(pnlCustomLabelText)
             pnlRequiredInformation.Controls.Clear()
             pnlOptionalInformation.Controls.Clear()
             pnlCustomLabelText.Controls.Clear()
@@ -438,6 +441,12 @@ Public Class frmManageOnlineAppParams
 #End Region
 
 #Region " Helpers "
+
+    Private Sub DisposeChildControls(ByVal pnl As Control)
+        For i As Integer = pnl.Controls.Count - 1 To 0 Step -1
+            pnl.Controls(i).Dispose()
+        Next
+    End Sub
 
     Private Sub PaintListViewItems(ByVal LV As ListView)
         If LV Is Nothing Then Exit Sub
