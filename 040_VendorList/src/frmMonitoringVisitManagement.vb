@@ -49,6 +49,7 @@ Public Class frmMonitoringVisitManagement
     Private mdsVendors As WIC.Vendor.dsMonitoringVisit
     Private mHasUnassignedVendors As Boolean = False
     Private mUnassignedWarningDisplayed As Boolean = False
+    Private mUseDefaultIcon As Boolean = False
 
 #End Region
 
@@ -79,6 +80,7 @@ Public Class frmMonitoringVisitManagement
         ' Clone gives the form its own icon object; with no icon passed, the designer default
         ' stays.
         Me.Icon = CType(If(FormIcon IsNot Nothing, FormIcon.Clone, Me.Icon), Drawing.Icon)
+        mUseDefaultIcon = (FormIcon Is Nothing)
         ' Must be set before the permission check, whose message uses Me.Text.
         Me.Text = FormTitle
 
@@ -609,8 +611,8 @@ Public Class frmMonitoringVisitManagement
         Try
 
             'Set the Dialog icon
-            Me.Text = mDialogText
-            Me.Icon = ResourceManager.GetIcon(4170D)
+            If String.IsNullOrEmpty(Me.Text) Then Me.Text = mDialogText
+            If mUseDefaultIcon Then Me.Icon = ResourceManager.GetIcon(4170D)
 
             ' Help File Setup
             Me.HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & "..\help\Vendor.chm"
@@ -732,6 +734,9 @@ Public Class frmMonitoringVisitManagement
                     If Me.cboMonitoringResources.SelectedIndex > 0 Then
                         resourceId = Me.cboMonitoringResources.SelectedValue
                     End If
+                    DisableHandlers()
+                    SetupMonitorResourceFilter(resourceId)
+                    EnableHandlers()
                 End If
             Else
                 MsgBox("Please select at least one Vendor to schedule.", MsgBoxStyle.Critical, Me.Text)
@@ -802,10 +807,10 @@ Public Class frmMonitoringVisitManagement
             Dim viewVendors As System.Data.DataView = mdsVendors.Vendors.Copy.DefaultView
             viewVendors.RowFilter = "" 'need this to bring back non matching rows from previous filter
 
-            ' The vendor filter matches on VENDORID, the combo's key, not on the displayed trade
-            ' name.
+            ' The vendor filter matches on the displayed trade name, so every location sharing
+            ' that name is shown.
             If (cboVendors.SelectedValue) <> ALL_ITEMS_STRINGID Then
-                viewVendors.RowFilter &= mdsVendors.Vendors.VENDORIDColumn.ColumnName & " = '" & cboVendors.SelectedValue & "' "
+                viewVendors.RowFilter &= mdsVendors.Vendors.TRADENAMEColumn.ColumnName & " = '" & cboVendors.GetItemText(cboVendors.SelectedItem).Replace("'", "''") & "' "
             End If
 
             dgvVendors.DataSource = viewVendors
