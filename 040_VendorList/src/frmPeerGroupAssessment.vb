@@ -114,12 +114,15 @@ Public Class frmPeerGroupAssessment
         If mPeerGroup.PeerGroupCode <> 0 Then
             peerGroupItem.Icon = Icon
             peerGroupItem.PeerGroup = mPeerGroup
-            If peerGroupItem.ShowDialog = DialogResult.OK Then
-                LoadPeerGroups()
-            End If
-            ' Forms shown with ShowDialog are not disposed when they close, so the dialog is
-            ' disposed here.
-            peerGroupItem.Dispose()
+            Try
+                If peerGroupItem.ShowDialog = DialogResult.OK Then
+                    LoadPeerGroups()
+                End If
+            Finally
+                ' Forms shown with ShowDialog are not disposed when they close, so the dialog is
+                ' disposed here.
+                peerGroupItem.Dispose()
+            End Try
         End If
     End Sub
 #End Region
@@ -173,10 +176,10 @@ Public Class frmPeerGroupAssessment
                     LoadPeerGroups()
                 End If
 
-                peerGroupItem.Dispose()
             Catch ex As Exception
                 HandleException(ex, Text)
             Finally
+                If peerGroupItem IsNot Nothing Then peerGroupItem.Dispose()
                 'set the cursor to default value
                 Cursor = Cursors.Default
             End Try
@@ -285,7 +288,7 @@ Public Class frmPeerGroupAssessment
                 ' Opening the dialog only for a cell hit keeps double-clicks on headers and empty
                 ' space from opening it.
                 If (currentCell.Type = System.Windows.Forms.DataGrid.HitTestType.Cell AndAlso Not (dgdPeerGroupPricing.DataSource Is Nothing)) Then
-                    ShowPeerGroupDialog()
+                    btnEdit_Click(btnEdit, EventArgs.Empty)
                 End If
             End If
         Catch ex As Exception
