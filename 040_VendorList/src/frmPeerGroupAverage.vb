@@ -565,7 +565,7 @@ Public Class frmPeerGroupAverage
                     End If
                     Return True
                 End If
-            ElseIf Not Value.OriginalValue Is Nothing AndAlso Not String.Equals(Value.OriginalValue.ToString, obj.GetValue(Value.PropertyName).ToString) Then
+            ElseIf Not Value.OriginalValue Is Nothing AndAlso (obj.GetValue(Value.PropertyName) Is Nothing OrElse Not String.Equals(Value.OriginalValue.ToString, obj.GetValue(Value.PropertyName).ToString)) Then
                 Return True
             End If
         End If
