@@ -124,8 +124,8 @@ Partial Public Class frmPeerGroupPricing
                 ' grid unchanged.
                 LoadPeerGroups()
             End If
-            frm.Dispose()
         End If
+        frm.Dispose()
     End Sub
 
 #End Region
@@ -317,7 +317,12 @@ Partial Public Class frmPeerGroupPricing
                     ' DataSource is Nothing only when no groups were loaded. In that case
                     ' mPeerGroup is Nothing and the dialog call must not run.
                     If Me.dgdPeerGroupPricing.DataSource IsNot Nothing Then
-                        ShowPeerGroupDialog()
+                        If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.WRITE, FeatureTypeEnum.PEER_GROUP_PRICES) Then
+                            ShowPeerGroupDialog()
+                        Else
+                            MsgBox(String.Format(ResourceManager.PermissionStrings(ResourceManager.PermissionErrorMessagesTypeEnum.LACK_EDIT_PERMISSION_ERR_MSG),
+                               "edit", "Peer Group"), MsgBoxStyle.Exclamation, Me.Text)
+                        End If
                     End If
                 End If
             End If
