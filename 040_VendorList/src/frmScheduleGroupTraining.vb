@@ -553,12 +553,15 @@ Public Class frmScheduleGroupTraining
                     specialTrainingDesc = saveFaceToFaceDialog.TrainingDescription
                     Me.uccTrainingDate.Value = .ScheduledDate
                     .Dispose()
-                Else : Return False
+                Else
+                    .Dispose()
+                    Return False
                 End If
             End With
 
 
         End If
+        saveFaceToFaceDialog.Dispose()
         mBrokenRules.Clear()
 
         Select Case vendorIndex
@@ -671,6 +674,7 @@ Public Class frmScheduleGroupTraining
                     Next
 
                 End If
+                sendLettersDialog.Dispose()
             End If
             If Me.chkPrintRoster.Checked Then
                 Dim annulTrainingListItems As New AnnualTrainingRosterItems
