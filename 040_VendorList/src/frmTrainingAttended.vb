@@ -178,6 +178,7 @@ Public Class frmTrainingAttended
         If mTrainingScheduledItems.Count = 0 Then
             MsgBox(mResourceManager.GetString(10641D), MsgBoxStyle.Exclamation, Me.Text)
             lvTraining.GridLines = False
+            myImageList.Dispose()
         Else
             lvTraining.GridLines = True
             mTrainingScheduledItems.Sort("VendorName", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
@@ -213,7 +214,9 @@ Public Class frmTrainingAttended
                 End Select
                 lvTraining.Items.Add(lvi)
             Next
+            Dim oldImageList As ImageList = lvTraining.SmallImageList
             lvTraining.SmallImageList = myImageList
+            If oldImageList IsNot Nothing Then oldImageList.Dispose()
 
             lvTraining.Refresh()
         End If
