@@ -71,7 +71,9 @@ Public Class frmVRVoucherItem
 
         ' An allowed quantity equal to the issued quantity is accepted; only a larger one is
         ' rejected.
-        If CInt(txtQuantityAllowed.Text) > CInt(lblQuantityIssued.Text) Then
+        If txtQuantityAllowed.Text.Trim() = "" Then
+            MsgBox("Please enter the Quantity Allowed.", MsgBoxStyle.Exclamation, "Edit Quantity Allowed")
+        ElseIf CInt(txtQuantityAllowed.Text) > CInt(lblQuantityIssued.Text) Then
             MsgBox("The Quantity Allowed cannot exceed the Quantity Issued.", MsgBoxStyle.Exclamation, "Edit Quantity Allowed")
         Else
             ' The stored value changes only on this path, so Cancel or closing leaves the caller's
