@@ -538,7 +538,7 @@ Partial Public Class frmVendorList
         '
         Me.mnuHelp.Index = 4
         Me.mnuHelp.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.miHelpOnScreen, Me.miVendorHelpTopics, Me.miAboutVendor})
-        Me.mnuHelp.Shortcut = System.Windows.Forms.Shortcut.F1
+        Me.mnuHelp.Shortcut = System.Windows.Forms.Shortcut.None
         Me.mnuHelp.Text = "&Help"
         '
         'miHelpOnScreen
