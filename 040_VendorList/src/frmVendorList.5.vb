@@ -913,6 +913,7 @@ Partial Public Class frmVendorList
 
             about.ShowDialog()
 
+            about.Dispose()
             about = Nothing
 
         Catch ex As Exception
