@@ -290,7 +290,7 @@ Public Class CdcStatisticsCalculator
         ' Standing weight-for-height is defined only for heights of 77 to 121.5 cm, whatever the
         ' age.
         If heightInCm >= MinHeightStanding And heightInCm <= MaxHeightStanding And _
-           weightInKgs >= MinWeight And weightInKgs <= MaxWeight Then
+           weightInKgs > MinWeight And weightInKgs <= MaxWeight Then
             GetWtHeightData(genderType)
             GetProperValuesBasedOnHeight(mWtHeights, CSng(heightInCm), L, M, S)
             retVal = CalcZandC(CSng(weightInKgs), L, M, S, zScore, percentage)
@@ -346,7 +346,7 @@ Public Class CdcStatisticsCalculator
 
         ' Recumbent weight-for-length is defined only for lengths of 45 to 103.5 cm.
         If heightInCm >= MinHeightRecumbent And heightInCm <= MaxHeightRecumbent And _
-           weightInKgs >= MinWeight And weightInKgs <= MaxWeight Then
+           weightInKgs > MinWeight And weightInKgs <= MaxWeight Then
             GetWtLengthData(genderType)
             GetProperValuesBasedOnHeight(mWtLengths, CSng(heightInCm), L, M, S)
             retVal = CalcZandC(CSng(weightInKgs), L, M, S, zScore, percentage)
@@ -518,8 +518,7 @@ Public Class CdcStatisticsCalculator
 
         If mWtLengths Is Nothing OrElse mWtLengthsGender <> genderType Then
             Try
-                mWtLengths = New WtLengths()
-                mWtLengthsGender = genderType
+                Dim loadedWtLengths As WtLengths = New WtLengths()
 
                 Dim filter As Filters = New Filters()
                 Dim fieldMappings As FieldMappings = Mapping.WtLengthMapping.GetMappings()
@@ -530,9 +529,12 @@ Public Class CdcStatisticsCalculator
 
                 mLocRefData.GetData(LocalReferenceData.TableEnum.WtLength, _
                                         fieldMappings, _
-                                        mWtLengths, _
+                                        loadedWtLengths, _
                                         filter, _
                                         False)
+
+                mWtLengths = loadedWtLengths
+                mWtLengthsGender = genderType
 
             Catch ex As Net.WebException
 
@@ -554,8 +556,7 @@ Public Class CdcStatisticsCalculator
 
         If mWtHeights Is Nothing OrElse mWtHeightsGender <> genderType Then
             Try
-                mWtHeights = New WtHeights()
-                mWtHeightsGender = genderType
+                Dim loadedWtHeights As WtHeights = New WtHeights()
 
                 Dim filter As Filters = New Filters()
                 Dim fieldMappings As FieldMappings = Mapping.WtHeightMapping.GetMappings()
@@ -566,9 +567,12 @@ Public Class CdcStatisticsCalculator
 
                 mLocRefData.GetData(LocalReferenceData.TableEnum.WtHeight, _
                                         fieldMappings, _
-                                        mWtHeights, _
+                                        loadedWtHeights, _
                                         filter, _
                                         False)
+
+                mWtHeights = loadedWtHeights
+                mWtHeightsGender = genderType
 
             Catch ex As Net.WebException
 
@@ -591,8 +595,7 @@ Public Class CdcStatisticsCalculator
         'Retrieve HtAge data if needed
         If mHtAges Is Nothing OrElse mHtAgesGender <> genderType Then
             Try
-                mHtAges = New HtAges()
-                mHtAgesGender = genderType
+                Dim loadedHtAges As HtAges = New HtAges()
 
                 Dim filter As Filters = New Filters()
                 Dim fieldMappings As FieldMappings = Mapping.HtAgeMapping.GetMappings()
@@ -603,9 +606,12 @@ Public Class CdcStatisticsCalculator
 
                 mLocRefData.GetData(LocalReferenceData.TableEnum.HtAge, _
                                         fieldMappings, _
-                                        mHtAges, _
+                                        loadedHtAges, _
                                         filter, _
                                         False)
+
+                mHtAges = loadedHtAges
+                mHtAgesGender = genderType
 
             Catch ex As Net.WebException
 
@@ -629,8 +635,7 @@ Public Class CdcStatisticsCalculator
         'Retrieve LgthAge data if needed
         If mLgthAges Is Nothing OrElse mLgthAgesGender <> genderType Then
             Try
-                mLgthAges = New LgthAges()
-                mLgthAgesGender = genderType
+                Dim loadedLgthAges As LgthAges = New LgthAges()
 
                 Dim filter As Filters = New Filters()
                 Dim fieldMappings As FieldMappings = Mapping.LgthAgeMapping.GetMappings()
@@ -641,9 +646,12 @@ Public Class CdcStatisticsCalculator
 
                 mLocRefData.GetData(LocalReferenceData.TableEnum.LgthAge, _
                                         fieldMappings, _
-                                        mLgthAges, _
+                                        loadedLgthAges, _
                                         filter, _
                                         False)
+
+                mLgthAges = loadedLgthAges
+                mLgthAgesGender = genderType
 
             Catch ex As Net.WebException
 
@@ -668,8 +676,7 @@ Public Class CdcStatisticsCalculator
         'Retrieve BmiAge data if needed
         If mBmiAges Is Nothing OrElse mBmiAgesGender <> genderType Then
             Try
-                mBmiAges = New BmiAges()
-                mBmiAgesGender = genderType
+                Dim loadedBmiAges As BmiAges = New BmiAges()
 
                 Dim filter As Filters = New Filters()
                 Dim fieldMappings As FieldMappings = Mapping.BmiAgeMapping.GetMappings()
@@ -680,9 +687,12 @@ Public Class CdcStatisticsCalculator
 
                 mLocRefData.GetData(LocalReferenceData.TableEnum.BmiAge, _
                                     fieldMappings, _
-                                    mBmiAges, _
+                                    loadedBmiAges, _
                                     filter, _
                                     False)
+
+                mBmiAges = loadedBmiAges
+                mBmiAgesGender = genderType
 
             Catch ex As Net.WebException
 
