@@ -154,7 +154,7 @@ Public Class WhoStatisticsCalculator
 
         ' Only age and weight are checked here. If the table does not cover an age inside this
         ' range, the lookup throws instead of returning -1.
-        If (ageInMonths >= 0) And (ageInMonths <= MaxAgeInMonths) And (weightInKgs >= MinWeight) And (weightInKgs <= MaxWeight) Then
+        If (ageInMonths >= 0) And (ageInMonths <= MaxAgeInMonths) And (weightInKgs > MinWeight) And (weightInKgs <= MaxWeight) Then
             ' Retrieve the standard tables needed for computing weight-for-age percentage
             GetWtAgeData(genderType)
             ' Lookup exceptions are not caught in this routine, so they reach the caller
@@ -197,7 +197,7 @@ Public Class WhoStatisticsCalculator
         Dim M As Single
         Dim S As Single
 
-        If (heightInCm >= MinHeightRecumbent) And (heightInCm <= MaxHeightRecumbent) And (weightInKgs >= MinWeight) And (weightInKgs <= MaxWeight) Then
+        If (heightInCm >= MinHeightRecumbent) And (heightInCm <= MaxHeightRecumbent) And (weightInKgs > MinWeight) And (weightInKgs <= MaxWeight) Then
             ' Retrieve the standard tables needed for computing recumbent-height-for-weight percentage
             GetWtLengthData(genderType)
             ' Height is narrowed to Single before the lookup; see the comparison in
@@ -307,6 +307,7 @@ Public Class WhoStatisticsCalculator
                 mWHOWtLengthsSex = genderType
 
             Catch ex As Exception
+                mWHOWtLengths = Nothing
                 Throw New Exception("Unable to load WHOWtLength data: " & ex.Message)
             End Try
 
@@ -330,6 +331,7 @@ Public Class WhoStatisticsCalculator
                 mWHOLgthAgesSex = genderType
 
             Catch ex As Exception
+                mWHOLgthAges = Nothing
                 Throw New Exception("Unable to load WHOLgthAge data: " & ex.Message)
             End Try
 
