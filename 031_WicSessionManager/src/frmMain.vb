@@ -187,7 +187,7 @@ Public Class frmMain
                     ' Truncate the string if it is longer than 63 characters because IcoNotify has a character 
                     ' limit of 63 characters.
                     ' http://support.microsoft.com/default.aspx?kbid=306518
-                    txtStatus.Length = 63
+                    If txtStatus.Length > 63 Then txtStatus.Length = 63
 
                     niSessionManager.Text = txtStatus.ToString
                     Refresh()
@@ -258,7 +258,7 @@ Public Class frmMain
                         End If
                     End With
 
-                    txtStatus.Length = 63
+                    If txtStatus.Length > 63 Then txtStatus.Length = 63
                     niSessionManager.Text = txtStatus.ToString
                     Refresh()
 
