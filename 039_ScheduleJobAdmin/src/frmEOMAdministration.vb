@@ -530,6 +530,7 @@ Private Sub ViewLog()
   Catch ex As Exception
     Throw ex
   Finally
+    formToDisplay.Dispose()
     formToDisplay = Nothing
     tr = Nothing
     logMessages = Nothing
