@@ -323,6 +323,7 @@ Private Sub VerifyAndUpdateSchedule(ByVal restart As Boolean, ByVal Rundate As D
         Dim resultForm As New frmBankReconcile
         resultForm.FileName = mFileName
         resultForm.ShowDialog()
+        resultForm.Dispose()
         ServicesInstance.BatchProcessService.SaveBatchProcessLogMessage(MsgBankReconcile, EOMProcessID)
       End If
     Else
