@@ -126,16 +126,20 @@ Public Class ctlFoodPricing
                 ' and would load a price list before the combo is ready. Setting SelectedIndex to
                 ' -1 clears that selection.
                 RemoveHandler cboPriceList.SelectedIndexChanged, AddressOf cboPriceList_SelectedIndexChanged
-                mPriceListDates = WIC.LocalCache.ServiceInstance.VendorServices().GetPriceListDates(mVendorInfo.Vendor.VendorId)
-                If Not mPriceListDates Is Nothing Then
-                    cboPriceList.DataSource = mPriceListDates.Tables(0)
-                    cboPriceList.DisplayMember = "PriceListDate"
-                    cboPriceList.ValueMember = "PriceListDate"
-                    cboPriceList.SelectedIndex = -1
-                End If
-                ' Reattached before index 0 is selected below, so that selection loads the survey
-                ' for the first date through cboPriceList_SelectedIndexChanged.
-                AddHandler cboPriceList.SelectedIndexChanged, AddressOf cboPriceList_SelectedIndexChanged
+                Try
+                    mPriceListDates = WIC.LocalCache.ServiceInstance.VendorServices().GetPriceListDates(mVendorInfo.Vendor.VendorId)
+                    If Not mPriceListDates Is Nothing Then
+                        cboPriceList.DataSource = mPriceListDates.Tables(0)
+                        cboPriceList.DisplayMember = "PriceListDate"
+                        cboPriceList.ValueMember = "PriceListDate"
+                        cboPriceList.SelectedIndex = -1
+                    End If
+                Finally
+                    ' Reattached before index 0 is selected below, so that selection loads the survey
+                    ' for the first date through cboPriceList_SelectedIndexChanged. Finally reattaches it
+                    ' even when the service call throws.
+                    AddHandler cboPriceList.SelectedIndexChanged, AddressOf cboPriceList_SelectedIndexChanged
+                End Try
 
                 If Not mPriceListDates Is Nothing Then
                     cboPriceList.SelectedIndex = 0
