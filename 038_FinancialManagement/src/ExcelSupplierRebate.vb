@@ -118,6 +118,13 @@ Public Class ExcelSupplierRebate
             End If
 
         Catch ex As Exception
+            ' Clean up anything
+            Try
+                mExcelApplication.DisplayAlerts = False
+                mExcelApplication.Workbooks.Close()
+                mExcelApplication.Quit()
+            Catch
+            End Try
             Throw ex
         Finally
             ' The Excel reference is dropped even on success, so each instance can build only
