@@ -460,6 +460,13 @@ Partial Public Class ExcelFNS798
              End If
 
          Catch ex As Exception
+             ' Clean up anything
+             Try
+                 mExcelApplication.DisplayAlerts = False
+                 mExcelApplication.Workbooks.Close()
+                 mExcelApplication.Quit()
+             Catch
+             End Try
              WIC.Common.Utilities.Rethrow(ex)
 
          Finally
