@@ -109,9 +109,9 @@ Public Class frmPeerGroupAssessment
     ''' list is reloaded only when the dialog returns OK.
     ''' </summary>
     Private Sub ShowPeerGroupDialog()
-        Dim peerGroupItem As frmPeerGroup = New frmPeerGroup
         'if mPeerGroup is "0" then it means this is the zero-th entry for the supplemental list.
         If mPeerGroup.PeerGroupCode <> 0 Then
+            Dim peerGroupItem As frmPeerGroup = New frmPeerGroup
             peerGroupItem.Icon = Icon
             peerGroupItem.PeerGroup = mPeerGroup
             Try
