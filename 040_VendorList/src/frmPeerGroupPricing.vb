@@ -111,21 +111,21 @@ Partial Public Class frmPeerGroupPricing
 
     Private Sub ShowPeerGroupDialog()
 
-        Dim frm As New frmPeerGroup
+        Using frm As New frmPeerGroup
 
-        ' Double-clicking bypasses the disabled Edit button, so this check also has to reject code
-        ' 0.
-        If mPeerGroup.PeerGroupCode <> 0 Then
-            frm.PeerGroup = mPeerGroup
-            frm.Icon = Me.Icon
+            ' Double-clicking bypasses the disabled Edit button, so this check also has to reject code
+            ' 0.
+            If mPeerGroup.PeerGroupCode <> 0 Then
+                frm.PeerGroup = mPeerGroup
+                frm.Icon = Me.Icon
 
-            If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                ' The list is reloaded only when the dialog returns OK, so cancelling leaves the
-                ' grid unchanged.
-                LoadPeerGroups()
+                If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    ' The list is reloaded only when the dialog returns OK, so cancelling leaves the
+                    ' grid unchanged.
+                    LoadPeerGroups()
+                End If
             End If
-        End If
-        frm.Dispose()
+        End Using
     End Sub
 
 #End Region
@@ -224,12 +224,12 @@ Partial Public Class frmPeerGroupPricing
             Cursor = Cursors.WaitCursor
 
             Try
-                Dim frm As New frmPeerGroup
-                frm.Icon = Me.Icon
-                If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    LoadPeerGroups()
-                End If
-                frm.Dispose()
+                Using frm As New frmPeerGroup
+                    frm.Icon = Me.Icon
+                    If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                        LoadPeerGroups()
+                    End If
+                End Using
             Catch ex As Exception
                 HandleException(ex, Me.Text)
             Finally
@@ -266,14 +266,14 @@ Partial Public Class frmPeerGroupPricing
             Cursor = Cursors.WaitCursor
 
             Try
-                Dim frm As New frmPeerGroupAverage
+                Using frm As New frmPeerGroupAverage
 
-                frm.Icon = Me.Icon
-                frm.PeerGroup = mPeerGroup
-                If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    LoadPeerGroups()
-                End If
-                frm.Dispose()
+                    frm.Icon = Me.Icon
+                    frm.PeerGroup = mPeerGroup
+                    If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                        LoadPeerGroups()
+                    End If
+                End Using
             Catch ex As Exception
                 HandleException(ex, Me.Text)
             Finally
