@@ -90,6 +90,7 @@ Public Class frmCorpParentZone
                     End If
                     mDataGridUpdated = True
                 End If
+                frmMaintainZone.Dispose()
             Else
                 MsgBox("You do not have sufficient permission to add Corporate Parent Zones. Please contact your supervisor.", MsgBoxStyle.Exclamation, Me.Text)
             End If
@@ -144,6 +145,7 @@ Public Class frmCorpParentZone
                     End If
                     mDataGridUpdated = True
                 End If
+                frmMaintainZone.Dispose()
             Else
                 MsgBox("You do not have sufficient permission to edit Corporate Parent Zones. Please contact your supervisor.", MsgBoxStyle.Exclamation, "Manage Online Application Parameters")
             End If
