@@ -207,6 +207,7 @@ Partial Public Class frmPeerGroupPricing
                 frm.PeerGroupId = mPeerGroup.PeerGroupCode
                 frm.PeerGroupDescription = mPeerGroup.Description
                 frm.ShowDialog()
+                frm.Dispose()
             Catch ex As Exception
                 HandleException(ex, Me.Text)
             Finally
