@@ -732,6 +732,7 @@ Partial Public Class frmVendorList
         If ApplicationManager.CurrentStaffMember.HasPermission(WIC.Security.AccessLevelTypeEnum.Read, WIC.Security.FeatureTypeEnum.AuthorizationStepManagement) Then
             lFrmCertificationSteps = New frmVendorCertificationSteps()
             lFrmCertificationSteps.ShowDialog()
+            lFrmCertificationSteps.Dispose()
         Else
             MsgBox("You do not have sufficient permission to view Manage Authorization Steps. Please contact your supervisor.", MsgBoxStyle.Exclamation, Me.Text)
         End If
