@@ -369,6 +369,7 @@ Handles mnu_File_Analysis.Click
             If CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Create, WIC.Security.FeatureTypeEnum.AddManageOnlineApplicationParams) Then
                 Dim objManageOnlineApplicationParams As New frmManageOnlineAppParams
                 objManageOnlineApplicationParams.ShowDialog()
+                objManageOnlineApplicationParams.Dispose()
 
             Else
                 MsgBox("You do not have sufficient permission to view Manage Online Application Parameters.  Please contact your supervisor.", MsgBoxStyle.Exclamation, Me.Text)
@@ -463,6 +464,7 @@ Handles mnu_File_Analysis.Click
                 ' the menu text stays in the title.
                 objfrmSelectCommunicationTemplate.Text = miManageCommunicationTemplates.Text.Replace("&", "")
                 objfrmSelectCommunicationTemplate.ShowDialog()
+                objfrmSelectCommunicationTemplate.Dispose()
 
             Else
                 ' Resource 5108 is a format string whose {0} slot takes the feature name.
@@ -580,12 +582,14 @@ Handles mnu_File_Analysis.Click
                 ' it moves if the install layout changes.
                 objfrmDirectShipmentItemRedemption.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & "..\help\vendor.chm"
                 objfrmDirectShipmentItemRedemption.ShowDialog()
+                objfrmDirectShipmentItemRedemption.Dispose()
             Else
                 If CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Read, WIC.Security.FeatureTypeEnum.DirectShipment) Then
                     Dim objfrmDirectShipmentItemRedemption As New WIC.Windows.FoodInstruments.frmDirectShipmentItemRedemption()
                     objfrmDirectShipmentItemRedemption.ViewOnly = True
                     objfrmDirectShipmentItemRedemption.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & "..\help\vendor.chm"
                     objfrmDirectShipmentItemRedemption.ShowDialog()
+                    objfrmDirectShipmentItemRedemption.Dispose()
                 Else
                     ' Resource 5001 carries a "#MSG#" placeholder, which is swapped for the
                     ' text of resource 5124.
