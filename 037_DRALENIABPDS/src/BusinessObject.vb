@@ -107,7 +107,7 @@ Imports System.Reflection
                     t.GetProperty(levelName, bindPropertyFlags)
                 Dim objType As Type
                 Dim objClass As DRALENIA.BPDS.BusinessObject
-                If (TypeInheritsFrom(prop.PropertyType, GetType(DRALENIA.BPDS.Base.BusinessObjectBase))) Then
+                If (pos >= 0 AndAlso TypeInheritsFrom(prop.PropertyType, GetType(DRALENIA.BPDS.Base.BusinessObjectBase))) Then
                     pos = fieldName.IndexOf(".")
                     Dim subFieldName As String = fieldName.Substring(pos + 1)
                     objClass = t.InvokeMember(levelName, BindingFlags.GetField Or BindingFlags.GetProperty Or BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase, Nothing, Me, New Object() {})
@@ -171,7 +171,7 @@ Imports System.Reflection
 
                 Dim prop As System.Reflection.PropertyInfo = _
                     t.GetProperty(levelName, bindPropertyFlags)
-                If (TypeInheritsFrom(prop.PropertyType, GetType(DRALENIA.BPDS.Base.BusinessObjectBase))) Then
+                If (pos >= 0 AndAlso TypeInheritsFrom(prop.PropertyType, GetType(DRALENIA.BPDS.Base.BusinessObjectBase))) Then
                     pos = fieldName.IndexOf(".")
                     Dim subFieldName As String = fieldName.Substring(pos + 1)
                     Dim objClass As DRALENIA.BPDS.BusinessObject = t.InvokeMember(levelName, bindPropertyFlags, Nothing, Me, New Object() {})
