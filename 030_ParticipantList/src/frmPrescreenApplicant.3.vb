@@ -530,8 +530,8 @@ Public Property StateWicIdCollection() As Hashtable
             ucboHeardAboutWIC.DropDownWidth = ucboHeardAboutWIC.CalculateDropdownWidth
 
         Catch ex As Exception
-            ' Failures are reported through the parent form instead of being thrown to the caller.
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            ' Failures are reported on this form instead of being thrown to the caller.
+            HandleException(ex, Me.Text)
         End Try
 
     End Sub
@@ -548,7 +548,7 @@ Public Property StateWicIdCollection() As Hashtable
             ' Runs after Load so that it acts on the rows Load just filled.
             ucboRelationshipRepresentative.HideInactiveRows()
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             If Not authRepRelationship Is Nothing Then
                 authRepRelationship = Nothing
@@ -568,7 +568,7 @@ Public Property StateWicIdCollection() As Hashtable
             ucboMaritalStatus.Load(LocalCache.Dictionary.DictionaryCategoryEnum.MaritalStatus, False, True, authRepMaritalStatus)
             ucboMaritalStatus.HideInactiveRows()
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             If Not authRepMaritalStatus Is Nothing Then
                 authRepMaritalStatus = Nothing
@@ -587,7 +587,7 @@ Public Property StateWicIdCollection() As Hashtable
             ucboEducationLevel.Load(LocalCache.Dictionary.DictionaryCategoryEnum.EducationLevel, False, True, authRepEducationLevel)
             ucboEducationLevel.HideInactiveRows()
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             If Not authRepEducationLevel Is Nothing Then
                 authRepEducationLevel = Nothing
@@ -606,7 +606,7 @@ Public Property StateWicIdCollection() As Hashtable
             Me.ucboRegisterToVote.Load(LocalCache.Dictionary.DictionaryCategoryEnum.YesNoDeclinedToAnswer, False, True, authRepRegisterToVote)
             Me.ucboRegisterToVote.HideInactiveRows()
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             If Not authRepRegisterToVote Is Nothing Then
                 authRepRegisterToVote = Nothing

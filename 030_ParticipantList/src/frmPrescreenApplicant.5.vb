@@ -380,7 +380,7 @@ Partial Public Class frmPrescreenApplicant
             e.Handled = Not (Utilities.IsAlphaCharacter(AscW(e.KeyChar)) Or _
                                         Utilities.IsSpecialCharacters(AscW(e.KeyChar)))
         Catch ex As Exception
-            CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
     End Sub
 
