@@ -336,7 +336,7 @@ Public Class frmBatchIssueHistoryDetail
       frmCheckDetails.Show()
 
     Catch ex As Exception
-      CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+      HandleException(ex, Me.Text)
     Finally
       Me.Cursor = Cursors.Default
     End Try
@@ -371,7 +371,7 @@ Public Class frmBatchIssueHistoryDetail
       frmReceiptConfirmation.Dispose()
 
     Catch ex As Exception
-      CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+      HandleException(ex, Me.Text)
     Finally
       Me.Cursor = Cursors.Default
     End Try
