@@ -133,6 +133,26 @@ Public Class SQLServerHelperTests
     End Sub
 
     <Fact>
+    Public Sub ALoadedTextClearedToNothingIsSavedAsNull()
+        Dim helper = mServer.NewHelper()
+        Dim address As Address = NewAddress("Alton")
+        address.Address2 = "Apt 4"
+        helper.Save(address)
+
+        Dim loaded As New Address()
+        loaded.AddressID = address.AddressID
+        helper.Load(loaded)
+        Assert.Equal("Apt 4", loaded.Address2)
+        loaded.Address2 = Nothing
+        helper.Save(loaded)
+
+        Dim again As New Address()
+        again.AddressID = address.AddressID
+        helper.Load(again)
+        Assert.Equal("", again.Address2)
+    End Sub
+
+    <Fact>
     Public Sub AZeroToNullFilterRenderedWithZeroRendersItsNewValueNextTime()
         Dim mappings As New FieldMappings()
         mappings.TableName = "Address"

@@ -995,7 +995,7 @@ Public Sub MapNonKeyParameters(ByVal parameters As IDataParameterCollection, ByV
                             ' Blank or whitespace-only text becomes NullValue. Any other text is
                             ' sent as a decimal, so " 42 " goes out as 42, and non-numeric text
                             ' makes Convert.ToDecimal throw a FormatException.
-                            If tmp.Trim().Length = 0 then
+                            If tmp Is Nothing OrElse tmp.Trim().Length = 0 then
                                 value = NullValue
                             Else
                                 ' must ensure the value goes to the database as
@@ -1006,7 +1006,7 @@ Public Sub MapNonKeyParameters(ByVal parameters As IDataParameterCollection, ByV
                         And fieldMapping.DatabaseType = DataType.VarChar Then
                             value = BO.GetValue(fieldMapping.PropertyName)
                             Dim tmp As String = CType(value, String)
-                            If tmp.Trim().Length = 0 Then
+                            If tmp Is Nothing OrElse tmp.Trim().Length = 0 Then
                                 value = NullValue
                             End If
                         ElseIf fieldMapping.DatabaseType = DataType.DateTime Then
