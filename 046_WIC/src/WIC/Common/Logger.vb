@@ -101,13 +101,16 @@ Namespace WIC.Common
         If mConfigLogLevel >= level Then
           SyncLock mLock
             CheckforLogRollover()
+            Try
             ' insure that timestamp appears ONLY ONCE at the beginning of the line
             sw.Write("{0} : ", DateTime.Now.ToString("HH:mm:ss:fff"))
             sw.Write("{0} : ", sFilename)
             'do not permit embedded crlf within a logged item
             sw.WriteLine(message.Replace(vbCrLf, " \n ").Replace(vbLf, " \n "))
             sw.Flush()
+            Finally
             sw.Close()
+            End Try
           End SyncLock
         End If
       Catch ex As Exception
@@ -120,12 +123,15 @@ Namespace WIC.Common
       Try
         SyncLock mLock
           CheckforLogRollover()
+          Try
           ' insure that timestamp appears ONLY ONCE at the beginning of the line
           sw.Write("{0} : ", DateTime.Now.ToString("HH:mm:ss:fff"))
           sw.Write("{0} : ", sFilename)
           sw.WriteLine(message.Replace(vbCrLf, " \n ").Replace(vbLf, " \n "))
           sw.Flush()
+          Finally
           sw.Close()
+          End Try
         End SyncLock
       Catch ex As Exception
       End Try
