@@ -232,9 +232,9 @@ Public Class frmComplianceBuyCheckList
                 listItem.VendorId = mFollowupActivity.VendorId
             End If
             listItem.Checks = New ComplianceBuyListChecks
-            ' The last visible row is the blank new-row line, so it is skipped. For example, three
-            ' entered checks give VisibleRowCount 4, and rows 0 to 2 are saved.
-            For rowindex As Integer = 0 To dgdComplianceBuyChecks.VisibleRowCount - 2
+            ' Every row of the bound list is saved; the grid's blank new-row line is not in it. For
+            ' example, three entered checks save rows 0 to 2.
+            For rowindex As Integer = 0 To mDataTable.DefaultView.Count - 1
                 Dim listCheck As New ComplianceBuyListCheck
                 ' A row whose cell was left empty is saved with an empty serial number, not
                 ' skipped.
