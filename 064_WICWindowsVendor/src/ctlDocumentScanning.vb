@@ -351,10 +351,9 @@ Public Class ctlDocumentScanning
             ' Each row dated on or before ActionDate overwrites RowIndex, but only the first row
             ' dated after it does. So the result is whichever of these the scan meets last. With
             ' ActionDate 10:00 and rows at 09:00, 09:30, 11:00 and 12:00, RowIndex goes 0, 1, 2
-            ' and stays 2. Rows 0 through VisibleRowCount are read; a row whose first cell can't
-            ' be read as a Date, or an index past the last row, throws and is skipped by the empty
-            ' Catch.
-            For i As Integer = 0 To dgScannedDocuments.VisibleRowCount
+            ' and stays 2. Every row is read; a row whose first cell can't be read as a Date throws
+            ' and is skipped by the empty Catch.
+            For i As Integer = 0 To dgScannedDocuments.RowCount - 1
                 Try
                     Dim dateString As Date = dgScannedDocuments(i, 0)
                     If dateString <= ActionDate Then
