@@ -190,6 +190,12 @@ Public Class ExcelFoodSalesCalculator
             End If
 
         Catch ex As Exception
+            Try
+                Me.mExcelApplication.DisplayAlerts = False
+                Me.mExcelApplication.Workbooks.Close()
+                Me.mExcelApplication.Quit()
+            Catch
+            End Try
             Throw ex
         Finally
             Me.mExcelApplication = Nothing
