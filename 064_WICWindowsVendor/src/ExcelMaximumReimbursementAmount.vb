@@ -141,6 +141,12 @@ Public Class ExcelMaximumReimbursementAmount
 
 
         Catch ex As Exception
+            Try
+                mExcelApplication.DisplayAlerts = False
+                mExcelApplication.Workbooks.Close()
+                mExcelApplication.Quit()
+            Catch
+            End Try
             Throw ex
         Finally
             ' The Excel reference is dropped after every run, so each instance can build only one
