@@ -148,6 +148,12 @@ Public Class ExcelCostContainmentCertification
             End If
 
         Catch ex As Exception
+            Try
+                mExcelApplication.DisplayAlerts = False
+                mExcelApplication.Workbooks.Close()
+                mExcelApplication.Quit()
+            Catch
+            End Try
             Throw ex
         Finally
             ' Clearing the reference does not close Excel. On success the user is left with the
