@@ -196,6 +196,7 @@ Public Class FormulaPurchased
             If wbCurrent Is Nothing = False Then
                 wbCurrent.Close()
             End If
+            excel.Quit()
             wsCurrent = Nothing
             wbCurrent = Nothing
             excel = Nothing
