@@ -354,7 +354,7 @@ Public Class frmClaim
             cboReason.SelectedIndex = -1
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
 
         Finally
             dictionaryListItems = Nothing
