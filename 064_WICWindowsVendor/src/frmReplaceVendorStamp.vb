@@ -180,7 +180,7 @@ Public Class frmReplaceVendorStamp
             End If
 
         Catch ex As Exception
-            CType(Me.ParentForm, Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             dli = Nothing
         End Try
