@@ -418,7 +418,7 @@ Public Class frmWholesaler
             End If
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             stateList = Nothing
         End Try
