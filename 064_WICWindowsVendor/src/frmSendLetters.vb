@@ -1021,7 +1021,7 @@ Public Class frmSendLetters
                 cboLabelType.DataSource = Nothing
             End If
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             listItems = Nothing
             Cursor = Cursors.Default
