@@ -662,7 +662,7 @@ Partial Public Class frmComplianceBuyWizard
             sites = Nothing
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
 
         Return theServiceSite
