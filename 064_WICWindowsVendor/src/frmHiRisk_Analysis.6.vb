@@ -361,7 +361,7 @@ Partial Public Class frmHiRisk_Analysis
                 Next
             End If
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
 
     End Sub
