@@ -71,12 +71,11 @@ Public Class frmFoodInstrumentSearch
 #Region "mdi tool bar buttons code"
     ''' <summary>
     ''' Turns "MM/YYYY" into "MM/01/YYYY" so a month-only entry can be checked as a full date. Input
-    ''' longer than 7 characters after trimming returns an empty string. The input must contain a
-    ''' "/", as the 99/9999 mask supplies.
+    ''' longer than 7 characters after trimming, or without a "/", returns an empty string.
     ''' </summary>
     Public Shared Function ConvertDate(ByVal dateInput As String) As String
         Dim dateOutput As String = ""
-        If dateInput.Trim.Length <= 7 Then
+        If dateInput.Trim.Length <= 7 AndAlso dateInput.Contains("/") Then
             Dim month As String
             Dim day As String
             Dim year As String
