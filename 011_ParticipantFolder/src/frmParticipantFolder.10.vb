@@ -945,9 +945,8 @@ Partial Public Class frmParticipantFolder
 
 
         Catch ex As Exception
-            ' This assumes the parent form is a DRALENIA.BPDS Form. Any failure while gathering
-            ' data ends up here, so nothing prints.
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            ' Any failure while gathering data ends up here, so nothing prints.
+            HandleException(ex, Me.Text)
         Finally
             'Dispose this class
             If InfoList IsNot Nothing Then
