@@ -271,7 +271,7 @@ Public Class frmScannedDocumentInformation
                 End With
             End If
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             mcDocumentImageType = Nothing
             mcBondDocumentImageType = Nothing
