@@ -777,7 +777,7 @@ Public Class frmCertifyApplicant
 			msReport = Nothing
 
 		Catch exp As Exception
-			CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(exp, Me.ParentForm.Text)
+			HandleException(exp, Me.Text)
 		Finally
 			If Not oCertNoticeList Is Nothing Then
 				oCertNoticeList = Nothing
@@ -841,7 +841,7 @@ Public Class frmCertifyApplicant
 
 
 		Catch errException As Exception
-			CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(errException, Me.ParentForm.Text)
+			HandleException(errException, Me.Text)
 		Finally
 			oSecurityMgr = Nothing
 			oActiveLocations = Nothing
