@@ -107,7 +107,7 @@ Public Class frmAgencyDateRangeWithExcelReportDialog
                 End With
             End If
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             objCountyAgencies = Nothing
         End Try
