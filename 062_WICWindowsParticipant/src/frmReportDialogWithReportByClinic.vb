@@ -539,7 +539,7 @@ Public Class frmReportDialogWithReportByClinic
                 cboAgency.SelectedIndex = -1
             End If
         Catch exp As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(exp, Me.ParentForm.Text)
+            HandleException(exp, Me.Text)
         Finally
             AddHandler cboAgency.SelectedIndexChanged, AddressOf cboAgency_SelectedIndexChanged
             agencyItems = Nothing
@@ -614,7 +614,7 @@ Public Class frmReportDialogWithReportByClinic
             ' Leaves no agency selected, so clinics are not loaded until the user picks one.
             cboAgency.SelectedIndex = -1
         Catch exp As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(exp, Me.ParentForm.Text)
+            HandleException(exp, Me.Text)
         Finally
             AddHandler cboAgency.SelectedIndexChanged, AddressOf cboAgency_SelectedIndexChanged
             agencyItems = Nothing
@@ -651,7 +651,7 @@ Public Class frmReportDialogWithReportByClinic
                 cboGrantee.SelectedIndex = -1
             End If
         Catch exp As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(exp, Me.ParentForm.Text)
+            HandleException(exp, Me.Text)
         Finally
             AddHandler cboGrantee.SelectedIndexChanged, AddressOf cboGrantee_SelectedIndexChanged
             oGranteeCol = Nothing
