@@ -127,7 +127,7 @@ Public Class frmInvestigationResult
 
         Catch ex As Exception
             ' Errors are reported and not rethrown, so Load still goes on to InitialInterface.
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             objDicListItems = Nothing
         End Try
