@@ -248,7 +248,7 @@ Public Class frmReportDialogParticipantAudit
             End If
 
         Catch ex As System.Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
 
     End Sub
