@@ -131,7 +131,7 @@ Partial Public Class frmHouseholdNew
             Me.ucboHeardAboutWIC.DropDownWidth = Me.ucboHeardAboutWIC.CalculateDropdownWidth()
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -201,7 +201,7 @@ Partial Public Class frmHouseholdNew
             Me.ucboRelationship.HideInactiveRows()
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
 
     End Sub
@@ -215,7 +215,7 @@ Partial Public Class frmHouseholdNew
             Me.ucboEducationLevel.HideInactiveRows()
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             If selectedValue IsNot Nothing Then selectedValue = Nothing
         End Try
@@ -229,7 +229,7 @@ Partial Public Class frmHouseholdNew
             Me.ucboRegisterToVote.HideInactiveRows()
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             If selectedValue IsNot Nothing Then selectedValue = Nothing
         End Try
@@ -243,7 +243,7 @@ Partial Public Class frmHouseholdNew
             Me.ucboMaritalStatus.HideInactiveRows()
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             If selectedValue IsNot Nothing Then selectedValue = Nothing
         End Try
