@@ -37,7 +37,7 @@ Public Class frmHouseholdNewRep
             ucboRelationship.Load(LocalCache.Dictionary.DictionaryCategoryEnum.AuthRepRelationship, False, True, strRelationship)
             ucboRelationship.HideInactiveRows()
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
     End Sub
     Private Sub LoadAuthRepEducationLevel()
@@ -51,7 +51,7 @@ Public Class frmHouseholdNewRep
             ucboEducationLevel.HideInactiveRows()
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             If Not oEduLevel Is Nothing Then
                 oEduLevel = Nothing
@@ -69,7 +69,7 @@ Public Class frmHouseholdNewRep
             ucboRegisterToVote.HideInactiveRows()
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             If Not oRegisterToVote Is Nothing Then
                 oRegisterToVote = Nothing
@@ -87,7 +87,7 @@ Public Class frmHouseholdNewRep
             ucboMaritalStatus.HideInactiveRows()
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             If Not oMaritalStatus Is Nothing Then
                 oMaritalStatus = Nothing
