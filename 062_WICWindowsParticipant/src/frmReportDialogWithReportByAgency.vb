@@ -360,7 +360,7 @@ Public Class frmReportDialogWithReportByAgency
                 End With
             End If
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             agencyList = Nothing
         End Try
