@@ -232,7 +232,7 @@ Dim monthcombos As Wic.LocalCache.DictionaryListItems
             End If
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             AddHandler Me.cboAgency.SelectedIndexChanged, AddressOf Me.cboAgency_SelectedIndexChanged
             lobjAgencies = Nothing
