@@ -702,7 +702,7 @@ Partial Public Class frmAddInfantInfo
       End If
       Dim searchResults As RequiredFields = CType(Me.mRequiredFields.Search(filters), RequiredFields)
 
-      ' With no match, or after an exception reported through the parent form, the function ends
+      ' With no match, or after an exception reported through this form, the function ends
       ' without a Return and yields False.
       If Not searchResults Is Nothing AndAlso searchResults.Count > 0 Then
 
@@ -714,7 +714,7 @@ Partial Public Class frmAddInfantInfo
       End If
 
     Catch ex As Exception
-      CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+      HandleException(ex, Me.Text)
     End Try
   End Function
 
