@@ -609,7 +609,7 @@ Partial Public Class frmEBTHouseholdDemo
 
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
 
         End Try
 
@@ -634,7 +634,7 @@ Partial Public Class frmEBTHouseholdDemo
             dbCache = Nothing
             sites = Nothing
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
         Return site
     End Function
