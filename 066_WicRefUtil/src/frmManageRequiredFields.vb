@@ -291,7 +291,7 @@ Public Class frmManageRequiredFields
             AddHandler cboWICStatus.SelectedIndexChanged, AddressOf Me.cboWICStatus_SelectedIndexChanged
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text())
+            Me.HandleException(ex, Me.Text)
         Finally
             wicStatuses = Nothing
         End Try
