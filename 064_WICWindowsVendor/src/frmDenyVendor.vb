@@ -49,7 +49,7 @@ Partial Public Class frmDenyVendor
 
         Catch ex As Exception
 
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
 
         Finally
 
