@@ -76,7 +76,7 @@ Public Class frmFirstDenialLetterReturned
             lst.Sort("Description", SortDirection.Ascending)
 
         Catch rx As Exception
-            CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(rx, ParentForm.Text)
+            HandleException(rx, Me.Text)
         Finally
             lst = Nothing
         End Try
