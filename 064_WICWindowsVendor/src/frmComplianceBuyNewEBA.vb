@@ -368,7 +368,7 @@ Public Class frmComplianceBuyNewEBA
             localData = Nothing
             serviceSites = Nothing
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
         Return serviceSite
     End Function
