@@ -271,7 +271,7 @@ Partial Public Class frmComplianceBuyManagement
             serviceSites = Nothing
 
         Catch ex As Exception
-            CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
 
         Return serviceSite
