@@ -148,7 +148,7 @@ Public Class frmMIMETOReportCriteria1
                 cboGrantee.SelectedIndex = -1
             End If
         Catch ex As Exception
-            CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             AddHandler cboGrantee.SelectedIndexChanged, AddressOf cboGrantee_SelectedIndexChanged
 
@@ -196,7 +196,7 @@ Public Class frmMIMETOReportCriteria1
                 cboAgency.SelectedIndex = -1
             End If
         Catch ex As Exception
-            CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             AddHandler cboAgency.SelectedIndexChanged, AddressOf cboAgency_SelectedIndexChanged
             oAgencies = Nothing
@@ -257,7 +257,7 @@ Public Class frmMIMETOReportCriteria1
             End If
             cboAgency.SelectedIndex = -1
         Catch ex As Exception
-            CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             AddHandler cboAgency.SelectedIndexChanged, AddressOf cboAgency_SelectedIndexChanged
             oAgencies = Nothing
