@@ -29,14 +29,14 @@ Partial Public Class frmComplianceBuyWizard
 
     ''' <summary>
     ''' Returns True only when the business rule allows compliance buys. Otherwise message 5087 is
-    ''' shown under the parent form's title and False is returned.
+    ''' shown under this form's title and False is returned.
     ''' </summary>
     Public Overrides Function CheckPreConditionsOK() As Boolean
         If BusinessRules.ShowComplianceBuy() Then
             Return True
         End If
         Dim resource As New WIC.Common.ResourceManager
-        MessageBox.Show(resource.GetString(5087), Me.ParentForm.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show(resource.GetString(5087), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Return False
     End Function
 
