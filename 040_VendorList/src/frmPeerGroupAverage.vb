@@ -448,7 +448,7 @@ Public Class frmPeerGroupAverage
             Else
                 ' With no rows there is nothing to print, so a message from the resource table
                 ' is shown instead.
-                MsgBox(rm.GetString(10204), MsgBoxStyle.Exclamation, Me.ParentForm.Text)
+                MsgBox(rm.GetString(10204), MsgBoxStyle.Exclamation, Me.Text)
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
