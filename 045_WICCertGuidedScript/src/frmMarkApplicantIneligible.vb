@@ -233,7 +233,7 @@ Public Class frmMarkApplicantIneligible
 
             ' Printing errors are reported here and not rethrown, so the OK handler still finishes
             ' after the participant is saved.
-            DirectCast(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
 
         Finally
 
@@ -302,7 +302,7 @@ Public Class frmMarkApplicantIneligible
 
         Catch ex As Exception
 
-            DirectCast(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
 
         Finally
 
