@@ -86,7 +86,7 @@ Public Class frmHHEBTAccount
             End If
 
         Catch ex As Exception
-            CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             objLocalMunicipality = Nothing
             objLocalMunicipalities = Nothing
@@ -113,7 +113,7 @@ Public Class frmHHEBTAccount
             End If
 
         Catch ex As Exception
-            CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             objCounty = Nothing
             objCounties = Nothing
