@@ -136,10 +136,10 @@ Partial Public Class frmStateOfficeReportList
 
                         End If
                     Catch ex As Exception
-                        ' A failure while loading goal names is reported through the parent form
+                        ' A failure while loading goal names is reported under this form's title
                         ' and not rethrown. The report still goes out, with whichever goal slots
                         ' were filled before the failure.
-                        DirectCast(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
+                        HandleException(ex, Me.Text)
                     Finally
                         lGoalSettingListItems = Nothing
                     End Try
