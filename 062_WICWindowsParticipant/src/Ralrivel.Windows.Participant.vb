@@ -199,9 +199,9 @@ Partial Public Class frmGenerateReports
                 strAgencyname = retAgencies.Item(0).Name
             End If
         Catch exc As Exception
-            ' Lookup errors are reported through the parent form's handler and are not raised
+            ' Lookup errors are reported through this form's handler and are not raised
             ' to the caller.
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(exc, Me.ParentForm.Text)
+            HandleException(exc, Me.Text)
         Finally
             retAgencies = Nothing
             Agencies = Nothing
