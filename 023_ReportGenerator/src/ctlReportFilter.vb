@@ -137,7 +137,7 @@ Public Class ctlReportFilter
             Case DataTypeNVarChar
                 umeValue1.InputMask = strInputMask.PadRight(columnLength, CharacterMask)
                 umeValue2.InputMask = strInputMask.PadRight(columnLength, CharacterMask)
-            Case DataTypeNumeric
+            Case DataTypeNumeric, DataTypeDecimal
                 If scale = 0 Then
                     umeValue1.InputMask = strInputMask.PadRight(columnLength, NumericMask)
                     umeValue2.InputMask = strInputMask.PadRight(columnLength, NumericMask)
@@ -160,14 +160,6 @@ Public Class ctlReportFilter
             Case DataTypeChar
                 umeValue1.InputMask = strInputMask.PadRight(columnLength, CharacterMask)
                 umeValue2.InputMask = strInputMask.PadRight(columnLength, CharacterMask)
-            Case DataTypeDecimal
-                If scale = 0 Then
-                    umeValue1.InputMask = strInputMask.PadRight(columnLength, NumericMask)
-                    umeValue2.InputMask = strInputMask.PadRight(columnLength, NumericMask)
-                Else
-                    umeValue1.InputMask = strInputMask.PadRight(precision - scale, NumericMask) & "." & strInputMask.PadRight(scale, NumericMask)
-                    umeValue2.InputMask = strInputMask.PadRight(precision - scale, NumericMask) & "." & strInputMask.PadRight(scale, NumericMask)
-                End If
         End Select
     End Sub
 
