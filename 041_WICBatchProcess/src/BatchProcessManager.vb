@@ -2368,8 +2368,13 @@ Public Class BatchProcessManager
                     DBUtil.ExecuteNonQuery(sp, Me.DBHelper.DatabaseConnection)
                 Else
                     sp.Transaction = Me.DBHelper.BeginTrans
-                    DBUtil.ExecuteNonQuery(sp, Me.DBHelper.DatabaseConnection)
-                    Me.DBHelper.CommitTrans()
+                    Try
+                        DBUtil.ExecuteNonQuery(sp, Me.DBHelper.DatabaseConnection)
+                        Me.DBHelper.CommitTrans()
+                    Catch
+                        Me.DBHelper.RollbackTrans()
+                        Throw
+                    End Try
                 End If
             End Using
         Catch ex As Exception
@@ -2498,6 +2503,8 @@ Public Class BatchProcessManager
         Try
             Me.DBHelper.BeginTrans()
 
+            Dim vendorDataSet As DataSet = Me.DBHelper.ExecuteDataSet("SELECT DISTINCT VendorId FROM V_PROCESS_PENDING_DISQUALIFICATION")
+
             'Update Vendor record
             sqlUpdateVendorText.Append("UPDATE Vendor ")
             sqlUpdateVendorText.Append("SET Vendor.CurrentStatus=5, ")
@@ -2532,11 +2539,11 @@ Public Class BatchProcessManager
             Next aDataRowView
 
             ' Insert a record into the StatusHistory table to track the status change record
-            If Len(VENDORID4STATUSHISTORY) > 0 Then
+            For Each vendorRowView As DataRowView In vendorDataSet.Tables(0).DefaultView
                 ' UpdateStatusHistory runs inside this transaction. Its Finally leaves the
                 ' connection open because a transaction is active.
-                UpdateStatusHistory(VENDORID4STATUSHISTORY, "5")
-            End If
+                UpdateStatusHistory(CType(vendorRowView("VendorId"), String), "5")
+            Next vendorRowView
 
             Me.DBHelper.CommitTrans()
         Catch ex As Exception
@@ -2624,12 +2631,18 @@ Public Class BatchProcessManager
                     ' The next 4 lines ensures that the AVGPRICE field is NOT updated with a erroneous calculation
                     'of ((Max + Min)/2). This is done to keep the strict definition of average
 
-                    Me.DBHelper.ExecuteNonQuery("UPDATE P SET AveragePrice=AveragePrice,MaxPrice=" &
+                    Using sp As SqlClient.SqlCommand = New SqlClient.SqlCommand("UPDATE P SET AveragePrice=AveragePrice,MaxPrice=" &
                         amount & ",ModifyUserId='" & userId &
                         "',ModifyDttm=(SELECT SystemDTTM from V_EOD_SYSTEMDATETIME) " &
                         "FROM Peergroupfooditem AS P JOIN FoodInstrumentItem AS FII ON " &
                         "(FII.DistributionItemId=P.DistributionItemId) " &
-                        "JOIN FoodInstrument AS FI ON FI.FoodInstrumentId=FII.FoodInstrumentId")
+                        "JOIN FoodInstrument AS FI ON FI.FoodInstrumentId=FII.FoodInstrumentId " &
+                        "WHERE P.PeerGroup=@PeerGroup AND FI.PeerGroup=@PeerGroup AND FI.FoodInstrumentType=@FoodInstrumentType")
+                        sp.Transaction = Me.DBHelper.Transaction
+                        sp.Parameters.AddWithValue("@PeerGroup", peerGroup)
+                        sp.Parameters.AddWithValue("@FoodInstrumentType", foodInstrumentType)
+                        DBUtil.ExecuteNonQuery(sp, Me.DBHelper.DatabaseConnection)
+                    End Using
 
                 Else
 
@@ -2702,13 +2715,19 @@ Public Class BatchProcessManager
                                         amount = CDbl(aRow("AvgPrice"))
                                         ' The next 4 lines ensures that the AVGPRICE field is NOT updated with a erroneous calculation
                                         'of ((Max + Min)/2). This is done to keep the strict definition of average
-                                        Me.DBHelper.ExecuteNonQuery(
+                                        Using sp As SqlClient.SqlCommand = New SqlClient.SqlCommand(
                                             "UPDATE P SET AveragePrice=AveragePrice,MaxPrice=" &
                                             amount & ",ModifyUserId='" & userId &
                                             "',ModifyDttm=(SELECT SystemDTTM from V_EOD_SYSTEMDATETIME) " &
                                             "FROM Peergroupfooditem AS P JOIN FoodInstrumentItem AS FII ON " &
                                             "(FII.DistributionItemId=P.DistributionItemId) " &
-                                            "JOIN FoodInstrument AS FI ON FI.FoodInstrumentId=FII.FoodInstrumentId")
+                                            "JOIN FoodInstrument AS FI ON FI.FoodInstrumentId=FII.FoodInstrumentId " &
+                                            "WHERE P.PeerGroup=@PeerGroup AND FI.FoodInstrumentType=@FoodInstrumentType")
+                                            sp.Transaction = Me.DBHelper.Transaction
+                                            sp.Parameters.AddWithValue("@PeerGroup", peerGroup)
+                                            sp.Parameters.AddWithValue("@FoodInstrumentType", foodInstrumentType)
+                                            DBUtil.ExecuteNonQuery(sp, Me.DBHelper.DatabaseConnection)
+                                        End Using
 
                                     Else
                                         amount = CDbl(aRow("AvgPrice"))
@@ -2888,7 +2907,7 @@ Public Class BatchProcessManager
     ''' </summary>
     Public Function DoWeCalculateTheOver50VendorPricesToday(ByVal givenDayOfMonth As Integer) As Boolean
         'default to the value passed in...
-        Dim DateOfDayToUpdateOver50VendorPrices = New DateTime(Now.Year, Now.Month, givenDayOfMonth)
+        Dim DateOfDayToUpdateOver50VendorPrices = New DateTime(Now.Year, Now.Month, Math.Min(givenDayOfMonth, DateTime.DaysInMonth(Now.Year, Now.Month)))
         ' Sunday is checked before Saturday. A Sunday moves back two days to Friday, so the
         ' Saturday check that follows cannot shift the date a second time.
         If DateOfDayToUpdateOver50VendorPrices.DayOfWeek = DayOfWeek.Sunday Then
