@@ -74,7 +74,7 @@ Public Class CDCPregnancyFile
             sSQL += "        P.ModifyUserid  = '" & Replace(mUserId, "'", "''") & "'" & vbCrLf
             sSQL += "FROM    Postpartum            P" & vbCrLf
             sSQL += "JOIN    TEMP_ME_CDC_Pregnancy T ON P.PostpartumID = T.PostpartumID" & vbCrLf
-            DBHelper.ExecuteNonQuery(sSQL)
+            Return DBHelper.ExecuteNonQuery(sSQL)
 
         Catch ex As Exception
             Rethrow(ex)
