@@ -23,9 +23,9 @@ Public Class CaseLoadFullyBreastFed
             currentDate = procCont.CurrentMonthEndDate.ToString("yyyyMM")
             nextMonthEndDate = procCont.NextMonthEndDate.ToString("yyyy-MM-dd HH:mm:ss")
             ' This relies on the fixed layout of the format above. Positions 0-7 hold
-            ' "yyyy-MM-", and positions 10-18 hold " HH:mm:ss". So "yyyy-MM-31 23:59:59"
-            ' becomes "yyyy-MM-01 23:59:59", keeping the month end's time of day.
-            nextMonthStartDate = nextMonthEndDate.Substring(0, 8) + "01" + nextMonthEndDate.Substring(10, 9)
+            ' "yyyy-MM-". So "yyyy-MM-31 23:59:59" becomes "yyyy-MM-01 00:00:00", the
+            ' start of the month's first day.
+            nextMonthStartDate = nextMonthEndDate.Substring(0, 8) + "01 00:00:00"
             procCont = Nothing
 
             ' Order matters. Each step commits its own transaction, and the mothers step reads
