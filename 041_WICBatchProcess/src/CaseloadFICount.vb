@@ -144,7 +144,7 @@ Public Class CaseloadFICount
 
             SInfo = Me.Qualifier + "FoodInstrument FI " + ControlChars.NewLine
             SInfo += " LEFT OUTER JOIN " + Me.Qualifier + "FoodInstrumentSet FIS ON FI.FoodInstrumentSetID = FIS.FoodInstrumentSetID " + ControlChars.NewLine
-            SInfo += " LEFT OUTER JOIN " + Me.Qualifier + "CaseLoadCount CLC ON FI.ProgramCode = CLC.ProgramCode" + ControlChars.NewLine
+            SInfo += " LEFT OUTER JOIN " + Me.Qualifier + "CaseLoadCount CLC ON FIS.ParticipationDate = CLC.ParticipationCYM AND FI.ProgramCode = CLC.ProgramCode" + ControlChars.NewLine
             SInfo += " AND 'FICOMPBY' = CLC.StateWICID " + ControlChars.NewLine
 
             WInfo = "FIS.ComplianceBuy = 'Y' AND " + ControlChars.NewLine
@@ -389,9 +389,13 @@ Public Class CaseloadFICount
             ' Flushes the last group, since no further key change will trigger it. With an empty
             ' result nothing is written and only the commit runs.
             If wrkFirstTime = False Then
-                mWrkRptedThisMonth = CStr(IIf(mWrkCountFIIssued > mWrkCountFIVoided, "Y", "N"))
+                mWrkRptedThisMonth = CStr(IIf(mWrkCountFIIssued > mWrkCountFIVoided And _
+                    wrkSavStateWICID <> Replace(FIComByWICID, "'", "", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary) And _
+                    wrkSavStateWICID <> Replace(NonIssueWICID, "'", "", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary), "Y", "N"))
                 mWrkRdmdThisMonth = _
-                CStr(IIf(((mWrkCountFIRedeemed + mWrkCountFIRejected) > 0), "Y", "N"))
+                CStr(IIf(((mWrkCountFIRedeemed + mWrkCountFIRejected) > 0) And _
+                    wrkSavStateWICID <> Replace(FIComByWICID, "'", "", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary) And _
+                    wrkSavStateWICID <> Replace(NonIssueWICID, "'", "", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary), "Y", "N"))
 
                 If wrkSavUpdateInd = "Y" Then
                     UpdateCaseLoadCount(wrkSavParticipationDate, wrkSavStateWICID, wrkSavProgramCode)
@@ -475,6 +479,11 @@ Public Class CaseloadFICount
             strSQL += " ELSE " + CStr(mWrkSumFIRedeemedRebate)
             strSQL += " END"
 
+            strSQL += ", COUNTFIREJECTED = CASE ProcessNbr WHEN " + CStr(mProcessNbr)
+            strSQL += " THEN COUNTFIREJECTED + " + CStr(mWrkCountFIRejected)
+            strSQL += " ELSE " + CStr(mWrkCountFIRejected)
+            strSQL += " END"
+
             strSQL += ", ProcessNbr = " + CStr(mProcessNbr)
 
             ' Only the single characters 1, 2, 4 and 5 are kept. Empty or any other value is
@@ -496,10 +505,9 @@ Public Class CaseloadFICount
                 stateWICID = Replace(FIComByWICID, "'", "", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary) Then
                 strSQL += ", RPTEDTHISMONTH = 'N', RDMDTHISMONTH = 'N' "
             Else
-                ' Because the SET sees the pre-update row, this compares COUNTFIISSUED and
-                ' COUNTFIVOIDED as they stood before this statement, not the values being written
-                ' above.
-                strSQL += ", RPTEDTHISMONTH = CASE WHEN COUNTFIISSUED > COUNTFIVOIDED THEN 'Y' ELSE 'N' END "
+                ' Because the SET sees the pre-update row, this rebuilds COUNTFIISSUED and
+                ' COUNTFIVOIDED as they are being written above before comparing them.
+                strSQL += ", RPTEDTHISMONTH = CASE WHEN (CASE ProcessNbr WHEN " + CStr(mProcessNbr) + " THEN COUNTFIISSUED + " + CStr(mWrkCountFIIssued) + " ELSE " + CStr(mWrkCountFIIssued) + " END) > (CASE ProcessNbr WHEN " + CStr(mProcessNbr) + " THEN COUNTFIVOIDED + " + CStr(mWrkCountFIVoided) + " ELSE " + CStr(mWrkCountFIVoided) + " END) THEN 'Y' ELSE 'N' END "
                 ' SQL Server evaluates every SET expression against the row as it was before this
                 ' UPDATE. So ProcessNbr here is the old value, even though ProcessNbr is assigned
                 ' further down in the same statement.
