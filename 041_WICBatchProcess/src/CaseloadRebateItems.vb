@@ -175,6 +175,9 @@ Public Class CaseloadRebateItems
 
             DBHelper.CommitTrans()
         Catch ex As Exception
+            If DBHelper.inTransaction Then
+                DBHelper.RollbackTrans()
+            End If
             Rethrow(ex)
         Finally
             ' The connection is closed only when no transaction is still open on it.
