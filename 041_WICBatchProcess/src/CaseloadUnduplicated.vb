@@ -525,11 +525,13 @@ Public Class CaseloadUnduplicated
 
             ' Enrolled Service Site ID
             sqlCmd.Append(" ENROLLPARTSERVICESITEID=" & _
-                    "(SELECT CLC.SERVICESITEID " & _
-                    "FROM  " & Qualifier & "CASELOADCOUNT CLC " & _
-                    "WHERE CLC.STATEWICID =  " & Qualifier & "CASELOADCOUNTUNDUP" & tableNameSuffix & _
-                    ".STATEWICID AND CLC.PARTICIPATIONCYM =  " & _
-                    participationCYM.ToString & "  AND CLC.PROGRAMCODE = 0 ), ")
+                    "(SELECT CE.SERVICESITEID " & _
+                    "FROM  " & Qualifier & "CASELOADCOUNTENROLLMENT CE " & _
+                    "WHERE  " & fiscalYear.ToString & "  =  " & Qualifier & _
+                    "CASELOADCOUNTUNDUP" & tableNameSuffix & _
+                    ".FISCALYEAR AND CE.STATEWICID =  " & Qualifier & "CASELOADCOUNTUNDUP" & tableNameSuffix & _
+                    ".STATEWICID AND CE.PARTICIPATIONCYM =  " & _
+                    participationCYM.ToString & "  AND CE.PROGRAMCODE = 0 ), ")
 
             ' Enrolled WIC Status
             sqlCmd.Append(" ENROLLPARTWICSTATUS=" & _
@@ -655,6 +657,7 @@ Public Class CaseloadUnduplicated
             ' The three deletes share one transaction, so a failure in any of them undoes all
             ' three.
             DBHelper.RollbackTrans()
+            WIC.Common.Utilities.Rethrow(ex)
         Finally
             If (Not DBHelper.inTransaction) AndAlso (DBHelper.DatabaseConnection.State = ConnectionState.Open) Then
                 DBHelper.DatabaseConnection.Close()
