@@ -84,10 +84,15 @@ Public Class HeaderRecord
     End Property
     ''' <summary>
     ''' Stored as text. After GenerateExportHeaderRecord that text is YYYYMMDD, and this getter
-    ''' converts it back through CType.
+    ''' converts it back to a date.
     ''' </summary>
     Public Property FileDate() As Date
         Get
+            Dim parsedDate As Date
+            If Date.TryParseExact(mFileDate, "yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture, _
+                                  System.Globalization.DateTimeStyles.None, parsedDate) Then
+                Return parsedDate
+            End If
             Return CType(mFileDate, Date)
         End Get
         Set(ByVal Value As Date)
@@ -173,18 +178,19 @@ Public Class HeaderRecord
         Dim day, month, year As String
         day = String.Empty
         month = String.Empty
-        year = CType(Date.Now.Year, String)
+        Dim currentDate As Date = Date.Now
+        year = CType(currentDate.Year, String)
         ' returns string as YYYYMMDD
-        If Date.Now.Month < 10 Then
+        If currentDate.Month < 10 Then
             month = "0"
         End If
 
-        month = month & CType(Date.Now.Month, String)
+        month = month & CType(currentDate.Month, String)
 
-        If Date.Now.Day < 10 Then
+        If currentDate.Day < 10 Then
             day = "0"
         End If
-        day = day & CType(Date.Now.Day, String)
+        day = day & CType(currentDate.Day, String)
 
         If format = "MMDD" Then ' if no year needed
             dateString.Append(month).Append(day)
