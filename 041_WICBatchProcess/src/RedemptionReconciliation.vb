@@ -60,7 +60,10 @@ Inherits EOMReportingBase
 
 		Catch ex As Exception
 			'Make sure that the temp table was dropped
-			DBHelper.ExecuteNonQuery("Drop table " + Qualifier + tempTableName)
+			Try
+				DBHelper.ExecuteNonQuery("Drop table " + Qualifier + tempTableName)
+			Catch
+			End Try
 			WIC.Common.Utilities.Rethrow(ex)
 		Finally
 
@@ -213,6 +216,7 @@ Inherits EOMReportingBase
 
         Catch ex As Exception
             DBHelper.RollbackTrans()
+            WIC.Common.Utilities.Rethrow(ex)
         Finally
 
             'Make sure the connection is closed.
@@ -397,6 +401,7 @@ Inherits EOMReportingBase
 
         Catch ex As Exception
             DBHelper.RollbackTrans()
+            WIC.Common.Utilities.Rethrow(ex)
         Finally
 
             'Make sure the connection is closed.
