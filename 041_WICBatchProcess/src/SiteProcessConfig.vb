@@ -120,9 +120,13 @@ Public Class SiteProcessConfig
                     ' external entities.
                     settings.DtdProcessing = DtdProcessing.Prohibit
                     settings.XmlResolver = Nothing
-                    Dim doc As XPathDocument = New XPathDocument(XmlReader.Create(New StreamReader(mConfigFileFullName), settings))
-                    ' Create an XPathNavigator for selecting node, evaluating expressions
-                    mDocNav = doc.CreateNavigator
+                    Using sr As New StreamReader(mConfigFileFullName)
+                        Using reader As XmlReader = XmlReader.Create(sr, settings)
+                            Dim doc As XPathDocument = New XPathDocument(reader)
+                            ' Create an XPathNavigator for selecting node, evaluating expressions
+                            mDocNav = doc.CreateNavigator
+                        End Using
+                    End Using
                 Else
                     ' The full path is attached under the ConfigFileName key. mDocNav stays
                     ' Nothing, so the next access looks for the file again.
@@ -244,13 +248,14 @@ Public Class SiteProcessConfig
         Dim list As List(Of String) = New List(Of String)
         configNav.MoveToFirstChild()
         Do
-            configNav.MoveToFirstAttribute()
-            If configNav.Name = "name" Then
-                list.Add(configNav.Value)
+            If configNav.MoveToFirstAttribute() Then
+                If configNav.Name = "name" Then
+                    list.Add(configNav.Value)
+                End If
+                ' This steps back from the attribute to the child element so MoveToNext moves to
+                ' the next sibling.
+                configNav.MoveToParent()
             End If
-            ' This steps back from the attribute to the child element so MoveToNext moves to
-            ' the next sibling.
-            configNav.MoveToParent()
         Loop While configNav.MoveToNext()
 
         Return list
