@@ -85,6 +85,7 @@ Public Class VendorHighRisk : Inherits EOMReportingBase
             DBHelper.CommitTrans()
 
         Catch ex As Exception
+            DBHelper.RollbackTrans()
             Common.Utilities.Rethrow(ex)
         Finally
             ' While a transaction is still open, the connection is left open for it. The
@@ -151,7 +152,7 @@ Public Class VendorHighRisk : Inherits EOMReportingBase
             strsql = strsql & "SELECT UFIT.FOODINSTRUMENTTYPE, "
             ' The percentage is pasted into the SQL as a literal, so the threshold arithmetic
             ' is done by the database.
-            strsql = strsql & " UFI.VENDORID, UFI.PEERGROUP, UFI.AVGPRICE, UFI.AVGPRICE + (UFI.AVGPRICE * (" & intHighAvgVendorOverPct & " / 100)) AS AVGPEERPRICE"
+            strsql = strsql & " UFI.VENDORID, UFI.PEERGROUP, UFI.AVGPRICE, UFI.AVGPRICE + (UFI.AVGPRICE * (" & intHighAvgVendorOverPct & " / 100.0)) AS AVGPEERPRICE"
             strsql = strsql & ", AVG(UFI.PAIDAMT) AS AVGVENDORPAID"
             strsql = strsql & " From"
             strsql = strsql & "("
@@ -330,8 +331,8 @@ Public Class VendorHighRisk : Inherits EOMReportingBase
             ' AvgPriceOver adds, and AvgPriceUnder subtracts, AVGPRICE times the percentage
             ' divided by 100. The percentages go in as literals and the database evaluates the
             ' arithmetic.
-            strSql = strSql & " FI.VENDORID, FI.PEERGROUP, pgfitp.AVGPRICE + (pgfitp.AVGPRICE * (" & intHighCostVendorOverPct & " / 100)) AS AvgPriceOver"
-            strSql = strSql & ", AVG(FI.PAIDAMT) AS AVGVENDORPAID, pgfitp.AVGPRICE - (pgfitp.AVGPRICE * (" & intHighCostVendorUnderPct & " / 100)) AS AvgPriceUnder"
+            strSql = strSql & " FI.VENDORID, FI.PEERGROUP, pgfitp.AVGPRICE + (pgfitp.AVGPRICE * (" & intHighCostVendorOverPct & " / 100.0)) AS AvgPriceOver"
+            strSql = strSql & ", AVG(FI.PAIDAMT) AS AVGVENDORPAID, pgfitp.AVGPRICE - (pgfitp.AVGPRICE * (" & intHighCostVendorUnderPct & " / 100.0)) AS AvgPriceUnder"
             strSql = strSql & " FROM " & Qualifier & "FoodInstrument FI,"
             strSql = strSql & Qualifier & "Vendor V,"
             strSql = strSql & Qualifier & "PEERGROUPFOODINSTTYPEPRICE PGFITP"
