@@ -20,7 +20,7 @@ Namespace Mapping
 				.Add(New FieldMapping("ClinicName", "ClinicName", False, "String", DataType.VarChar, 8))
 				.Add(New FieldMapping("StateWICID", "StateWICID", False, "String", DataType.VarChar, 10))
 				.Add(New FieldMapping("ParticipantName", "ParticipantName", False, "String", DataType.VarChar, 50))
-				.Add(New FieldMapping("Address", "Address", False, "Date", DataType.VarChar, 50))
+				.Add(New FieldMapping("Address", "Address", False, "String", DataType.VarChar, 50))
 				.Add(New FieldMapping("City", "City", False, "String", DataType.VarChar, 30))
 				' State reads the two-character StateAbbrev column.
 				.Add(New FieldMapping("State", "StateAbbrev", False, "String", DataType.VarChar, 2))
