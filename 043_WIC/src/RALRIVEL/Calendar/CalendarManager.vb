@@ -56,6 +56,7 @@ Partial Public Class CalendarManager
         Try
             sql = "UPDATE CLASSENROLLMENT SET FOLLOWUPCOMPLETED='" & IIf(FollowupCompleted, "Y", "N") & "'," & "FOLLOWUPCOMMENTS='" & Replace(FollowupComments, "'", "''") & "',FOLLOWUPDATE='" & FollowupDate & "',MISSEDNOTICEPRODUCED='" & IIf(IsMissedNoticeProduced, "Y", "N") & "' where " & "HOUSEHOLDID='" & Replace(Householdid, "'", "''") & "' and CLASSSCHEDULEID=" & ClassScheduleID
             DBHelper.ExecuteNonQuery(sql)
+            Return True
         Catch ex As Exception
             Throw ex
         Finally
@@ -444,10 +445,12 @@ Partial Public Class CalendarManager
         Dim savedAppt As Appointment = New Appointment
         Dim memInfo As New WIC.Participant.Member
         Dim returning As AppointmentListItem
+        Dim ownsTrans As Boolean = False
 
         Try
             If (DBHelper.Transaction Is Nothing) Then
                 DBHelper.BeginTrans()
+                ownsTrans = True
             End If
             If (appointment.AppointmentId = 0) Then
                 DBHelper.Save(appointment)
@@ -489,7 +492,7 @@ Partial Public Class CalendarManager
             End If
             apptIds.Add(appointment.AppointmentId)
             apptBOC = GetSchedules(apptIds, "1")
-            If (DBHelper.Transaction IsNot Nothing) Then
+            If (ownsTrans AndAlso DBHelper.Transaction IsNot Nothing) Then
                 DBHelper.CommitTrans()
             End If
             If (apptBOC.Count > 0) Then
@@ -500,7 +503,7 @@ Partial Public Class CalendarManager
                 Return returning
             End If
         Catch ex As Exception
-            If Not (DBHelper.Transaction Is Nothing) Then
+            If ownsTrans AndAlso Not (DBHelper.Transaction Is Nothing) Then
                 DBHelper.RollbackTrans()
             End If
 
