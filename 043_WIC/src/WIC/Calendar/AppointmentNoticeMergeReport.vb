@@ -261,13 +261,13 @@ Namespace WIC.Calendar
                                                EMailPriorityTypeEnum.High, _
                                                "")
 
-                        ' A failed send adds only the addresses that fail validation. If both
-                        ' addresses are valid, the failure is not reported.
+                        ' A failed send adds the addresses that fail validation. If both
+                        ' addresses are valid, the member entry is added.
                         If Not EMailSendor.Success Then
                             If Not Utilities.IsEmailAddressValid(Appointment.ClinicEmail) Then
                                 ErrorList.Add(Appointment.ClinicEmail & ",Clinic")
                             End If
-                            If Not Utilities.IsEmailAddressValid(Appointment.MemberEmail) Then
+                            If Not Utilities.IsEmailAddressValid(Appointment.MemberEmail) OrElse Utilities.IsEmailAddressValid(Appointment.ClinicEmail) Then
                                 ErrorList.Add(Appointment.MemberEmail & "," & Appointment.StateWicId)
                             End If
                         End If
