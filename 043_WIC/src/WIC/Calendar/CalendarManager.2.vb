@@ -248,8 +248,8 @@ Namespace WIC.Calendar
                                   "FROM   V_UPCOMINGAPPOINTMENTS " & ControlChars.CrLf &
                                   "WHERE  AgencyID         = '" & Replace(agencyId, "'", "''") & "' " & ControlChars.CrLf &
                                   "AND    ServiceSiteID    = '" & Replace(clinicIdsList(i).Trim(), "'", "''") & "' " & ControlChars.CrLf &
-                                  "AND    AppointmentDate >= '" & startDate & "' " & ControlChars.CrLf &
-                                  "AND    AppointmentDate <= '" & endDate & "' "
+                                  "AND    AppointmentDate >= '" & startDate.ToString("s") & "' " & ControlChars.CrLf &
+                                  "AND    AppointmentDate <= '" & endDate.ToString("s") & "' "
 
                             ' A resourceId of 0 or less adds no resource filter, so rows for all
                             ' resources come back.
@@ -302,8 +302,8 @@ Namespace WIC.Calendar
                           "FROM   V_UPCOMINGAPPOINTMENTS " & ControlChars.CrLf &
                           "WHERE  AgencyID         = '" & Replace(agencyId, "'", "''") & "' " & ControlChars.CrLf &
                           "AND    ServiceSiteID    = '" & Replace(clinicIds.Trim(), "'", "''") & "' " & ControlChars.CrLf &
-                          "AND    AppointmentDate >= '" & startDate & "' " & ControlChars.CrLf &
-                          "AND    AppointmentDate <= '" & endDate & "' "
+                          "AND    AppointmentDate >= '" & startDate.ToString("s") & "' " & ControlChars.CrLf &
+                          "AND    AppointmentDate <= '" & endDate.ToString("s") & "' "
 
                     If (resourceId > 0) Then
                         Sql = Sql & ControlChars.Cr & "AND AppointmentResourceID=" & resourceId
@@ -377,7 +377,7 @@ Namespace WIC.Calendar
                               "FROM   dbo.V_Upcoming_HighRisk_Appointments" & ControlChars.CrLf &
                               "WHERE  AgencyID         = '" & Replace(agencyId, "'", "''") & "'" & ControlChars.CrLf &
                               "AND    ServiceSiteID    = '" & Replace(clinicIdsList(i).Trim(), "'", "''") & "'" & ControlChars.CrLf &
-                              "AND    AppointmentDate BETWEEN '" & startDate & "' AND '" & endDate & "'"
+                              "AND    AppointmentDate BETWEEN '" & startDate.ToString("s") & "' AND '" & endDate.ToString("s") & "'"
                         If (resourceId > 0) Then
                             Sql = Sql & ControlChars.CrLf & "AND    AppointmentResourceID = " & resourceId
                         End If
@@ -417,7 +417,7 @@ Namespace WIC.Calendar
                           "FROM   dbo.V_Upcoming_HighRisk_Appointments" & ControlChars.CrLf &
                           "WHERE  AgencyID         = '" & Replace(agencyId, "'", "''") & "'" & ControlChars.CrLf &
                           "AND    ServiceSiteID    = '" & Replace(clinicIds.Trim(), "'", "''") & "'" & ControlChars.CrLf &
-                          "AND    AppointmentDate BETWEEN '" & startDate & "' AND '" & endDate & "'"
+                          "AND    AppointmentDate BETWEEN '" & startDate.ToString("s") & "' AND '" & endDate.ToString("s") & "'"
                     If (resourceId > 0) Then
                         Sql = Sql & ControlChars.CrLf & "AND    AppointmentResourceID = " & resourceId
                     End If
