@@ -576,7 +576,13 @@ Partial Public Class CalendarManager
                 ' check if the dates were processed
                 If Not isProcessed Then
                     For i As Integer = 0 To DateDiff(DateInterval.Day, startDate, endDate)
+                        eventText = New Text.StringBuilder
+                        eventText.Append(Format(DateAdd(DateInterval.Day, CDbl(i), startDate), "MM/dd/yyyy"))
+                        eventText.Append(" - ")
                         eventText.Append("The business day was not defined ")
+                        logItem = New LogItem
+                        logItem.EventText = eventText.ToString
+                        log.Add(logItem)
                     Next
 
                 End If
