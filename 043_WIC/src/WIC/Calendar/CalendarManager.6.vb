@@ -246,6 +246,7 @@ Namespace WIC.Calendar
                                 " and APPOINTMENTDATE='" & CDate(appointmentDate) & "'"
 
                 DBHelper.ExecuteNonQuery(UpdQuery)
+                Return True
             Catch ex As System.Exception
                 Throw ex
             Finally
@@ -409,7 +410,7 @@ Namespace WIC.Calendar
 
                 End If
 
-                If (startDate.Date <> Nothing) Then
+                If (endDate.Date <> Nothing) Then
 
                     filters.Add(New Filter("ApptDate", OperatorType.LessThanOrEqualTo, endDate))
 
