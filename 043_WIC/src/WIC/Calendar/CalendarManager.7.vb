@@ -81,7 +81,7 @@ Namespace WIC.Calendar
                 ' This turns a four-character 24-hour time into 12-hour text. For example, "1430"
                 ' gives "02:30 PM" and "0915" gives "09:15 AM". It relies on the first two
                 ' characters being the hour and the last two the minutes.
-                strSQL &= "		APPOINTMENTTIME= CASE WHEN LEFT(A.APPOINTMENTTIME,2)>11 THEN CASE WHEN CAST(CONVERT(VARCHAR,CONVERT(INTEGER,LEFT(A.APPOINTMENTTIME,2))-12) AS INTEGER) <11 THEN '0'+ CONVERT(VARCHAR,CONVERT(INTEGER,LEFT(A.APPOINTMENTTIME,2))-12) ELSE   CONVERT(VARCHAR,CONVERT(INTEGER,LEFT(A.APPOINTMENTTIME,2))-12) END + ':'+RIGHT(A.APPOINTMENTTIME,2)+' PM' " & _
+                strSQL &= "		APPOINTMENTTIME= CASE WHEN LEFT(A.APPOINTMENTTIME,2)>11 THEN CASE WHEN CONVERT(INTEGER,LEFT(A.APPOINTMENTTIME,2))=12 THEN '12' WHEN CAST(CONVERT(VARCHAR,CONVERT(INTEGER,LEFT(A.APPOINTMENTTIME,2))-12) AS INTEGER) <10 THEN '0'+ CONVERT(VARCHAR,CONVERT(INTEGER,LEFT(A.APPOINTMENTTIME,2))-12) ELSE   CONVERT(VARCHAR,CONVERT(INTEGER,LEFT(A.APPOINTMENTTIME,2))-12) END + ':'+RIGHT(A.APPOINTMENTTIME,2)+' PM' " & _
                                                 "			 ELSE LEFT(A.APPOINTMENTTIME,2)+':'+RIGHT(A.APPOINTMENTTIME,2)+ ' AM' END " & vbCrLf
                 strSQL &= " " & _
                         " From  Appointment A " & vbCrLf & _
@@ -191,6 +191,7 @@ Namespace WIC.Calendar
         ''' </summary>
         Public Sub DecrementResourceColumn(appointmentIds As String)
             Dim sSQL As String
+            Dim ownsTransaction As Boolean = False
             ' A null list is treated as empty. An empty list splits into one blank part, which
             ' fails to parse, so null or empty input throws ArgumentException before any database
             ' work.
@@ -215,14 +216,15 @@ Namespace WIC.Calendar
                 sSQL = sSQL.Replace("<APPIDS>", String.Join(",", idParts))
                 If (DBHelper.Transaction Is Nothing) Then
                     DBHelper.BeginTrans()
+                    ownsTransaction = True
                 End If
                 DBHelper.ExecuteNonQuery(sSQL)
-                DBHelper.CommitTrans()
+                If ownsTransaction Then DBHelper.CommitTrans()
 
             Catch ex As Exception
-                ' Any failure in the update rolls the transaction back, and the exception is then
-                ' rethrown to the caller.
-                DBHelper.RollbackTrans()
+                ' Any failure in the update rolls back a transaction started here, and the
+                ' exception is then rethrown to the caller.
+                If ownsTransaction Then DBHelper.RollbackTrans()
                 Throw ex
             Finally
                 If (Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open) Then
@@ -475,8 +477,8 @@ Namespace WIC.Calendar
                     endTimeInRange = 1
                 End If
 
-                ' OR' both Results. If 1 then There's A Conflicting Time Period.
-                If startTimeInRange Or endTimeInRange Then
+                ' OR' both Results with an enclosing period check. If true then There's A Conflicting Time Period.
+                If startTimeInRange = 1 OrElse endTimeInRange = 1 OrElse (bh.StartTimeAsInt <= startTime AndAlso bh.EndTimeAsInt >= endTime) Then
                     isBusinessHourConflicting = True
                     Exit For
                 End If
