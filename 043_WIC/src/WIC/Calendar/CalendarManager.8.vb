@@ -259,7 +259,7 @@ Namespace WIC.Calendar
         ''' <summary>
         ''' Time-overlap test on HHMM strings cast to int. A row clashes when it starts before
         ''' endTime and its start plus duration is past startTime. The bounds are exclusive: an
-        ''' appointment at 0900 for 30 gives 930, so a request starting at 0930 does not clash.
+        ''' appointment at 0900 for 30 ends at 0930, so a request starting at 0930 does not clash.
         ''' </summary>
         Public Function AppointmentsScheduledForDateTime(ByVal agencyID As String, _
             ByVal clinicID As String, _
@@ -274,7 +274,7 @@ Namespace WIC.Calendar
                         " And agencyID = '" & EscapeSqlText(agencyID) & "' " & vbCrLf & _
                         " and appointmentdate = '" & appointmentDate & "' " & vbCrLf & _
                         " and convert(int, appointmenttime) < convert(int,'" & EscapeSqlText(endTime) & "') " & vbCrLf & _
-                        " and convert(int, appointmenttime) + convert(int, duration) >  convert(int,'" & EscapeSqlText(startTime) & "') "
+                        " and (convert(int, appointmenttime) / 100) * 60 + convert(int, appointmenttime) % 100 + convert(int, duration) >  (convert(int,'" & EscapeSqlText(startTime) & "') / 100) * 60 + convert(int,'" & EscapeSqlText(startTime) & "') % 100 "
 
                 If DBHelper.ExecuteScalar(sqlStr) > 0 Then
                     Return True
@@ -289,7 +289,7 @@ Namespace WIC.Calendar
                         " and CS.servicesiteid = '" & EscapeSqlText(clinicID) & "'  " & vbCrLf & _
                         " and CS.classdate = '" & appointmentDate & "' " & vbCrLf & _
                         " and convert(int, classtime) < convert(int,'" & EscapeSqlText(endTime) & "') " & vbCrLf & _
-                        " and convert(int, classtime) + convert(int, duration) >  convert(int,'" & EscapeSqlText(startTime) & "') "
+                        " and (convert(int, classtime) / 100) * 60 + convert(int, classtime) % 100 + convert(int, duration) >  (convert(int,'" & EscapeSqlText(startTime) & "') / 100) * 60 + convert(int,'" & EscapeSqlText(startTime) & "') % 100 "
                     If DBHelper.ExecuteScalar(sqlStr) > 0 Then
                         Return True
                     Else
@@ -374,7 +374,7 @@ Namespace WIC.Calendar
                         " and appointmentdate = '" & appointmentDate & "' " & vbCrLf & _
                         " and appointmentresourceid = '" & EscapeSqlText(appointmentResourceID) & "' " & vbCrLf & _
                         " and convert(int, appointmenttime) < convert(int,'" & EscapeSqlText(endTime) & "') " & vbCrLf & _
-                        " and convert(int, appointmenttime) + convert(int, duration) >  convert(int,'" & EscapeSqlText(startTime) & "') "
+                        " and (convert(int, appointmenttime) / 100) * 60 + convert(int, appointmenttime) % 100 + convert(int, duration) >  (convert(int,'" & EscapeSqlText(startTime) & "') / 100) * 60 + convert(int,'" & EscapeSqlText(startTime) & "') % 100 "
                 If DBHelper.ExecuteScalar(sqlStr) > 0 Then
                     Return True
                 Else
@@ -388,7 +388,7 @@ Namespace WIC.Calendar
                             " and CS.classdate = '" & appointmentDate & "' " & vbCrLf & _
                             " and CS.appointmentresourceid = '" & EscapeSqlText(appointmentResourceID) & "' " & vbCrLf & _
                             " and convert(int, CS.classtime) < convert(int,'" & EscapeSqlText(endTime) & "') " & vbCrLf & _
-                            " and convert(int, CS.classtime) + convert(int, duration) >  convert(int,'" & EscapeSqlText(startTime) & "') "
+                            " and (convert(int, CS.classtime) / 100) * 60 + convert(int, CS.classtime) % 100 + convert(int, duration) >  (convert(int,'" & EscapeSqlText(startTime) & "') / 100) * 60 + convert(int,'" & EscapeSqlText(startTime) & "') % 100 "
                         If DBHelper.ExecuteScalar(sqlStr) > 0 Then
                             Return True
                         Else
@@ -445,7 +445,7 @@ Namespace WIC.Calendar
                             " and CS.classdate = '" & appointmentDate & "' " & vbCrLf & _
                             " and CS.appointmentresourceid = '" & EscapeSqlText(appointmentResourceID) & "' " & vbCrLf & _
                             " and convert(int, CS.classtime) < convert(int,'" & EscapeSqlText(endTime) & "') " & vbCrLf & _
-                            " and convert(int, CS.classtime) + convert(int, duration) >  convert(int,'" & EscapeSqlText(startTime) & "') "
+                            " and (convert(int, CS.classtime) / 100) * 60 + convert(int, CS.classtime) % 100 + convert(int, duration) >  (convert(int,'" & EscapeSqlText(startTime) & "') / 100) * 60 + convert(int,'" & EscapeSqlText(startTime) & "') % 100 "
                         If DBHelper.ExecuteScalar(sqlStr) > 0 Then
                             Return True
                         Else
