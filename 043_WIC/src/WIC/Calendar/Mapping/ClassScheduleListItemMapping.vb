@@ -39,7 +39,7 @@ Namespace WIC.Calendar.Mapping
                 .Add(New FieldMapping("AppointmentResourceId", "APPOINTMENTRESOURCEID", False, "Int32", DataType.Int32, 5))
                 .Add(New FieldMapping("ClassTypeId", "CLASSTYPEID", False, "Int32", DataType.Int32, 5))
                 
-                .Add(New FieldMapping("StateWicId", "STATEWICID", False, "String", DataType.String, 3))
+                .Add(New FieldMapping("StateWicId", "STATEWICID", False, "String", DataType.String, 8))
                 .Add(New FieldMapping("LanguagePreferred", "LanguagePreferred", False, "String", DataType.String, 2))
                 
             End With
