@@ -554,7 +554,7 @@ Public Class ScheduleListItem
                     ' Cuts the last three characters, the space and AM or PM, so "0930 AM" becomes
                     ' "0930".
                     mStrTime = mStrTime.Substring(0, mStrTime.Length - 3)
-                    Return Integer.Parse(mStrTime)
+                    Return Integer.Parse(mStrTime) Mod 1200 + CInt(IIf(mTime.EndsWith("PM"), 1200, 0))
 
                 Else
                     ' Any time without the M suffix must already be plain digits, or Integer.Parse
@@ -609,6 +609,7 @@ Public Class ScheduleListItem
                 ' Reads fixed positions, so the text must have at least four characters in HHmm
                 ' form. "930" fails here.
                 mHour = Integer.Parse(mStrTotalTime.Substring(0, 2))
+                If mTime.EndsWith("M") Then mHour = mHour Mod 12 + CInt(IIf(mTime.EndsWith("PM"), 12, 0))
 
                 mMinute = Integer.Parse(mStrTotalTime.Substring(2, 2))
 
