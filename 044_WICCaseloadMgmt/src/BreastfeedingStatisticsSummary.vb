@@ -695,7 +695,7 @@ Public Class BreastfeedingStatisticsSummary : Inherits CaseLoadReportBase
 
 			For iLoop = iFromLoop To iToLoop
 				If iLoop = iFromLoop Then
-					sSQL = "         SELECT          "
+					sSQL = String.Empty
 				Else
 					sSQL &= "  UNION ALL" & vbCrLf & "        SELECT "
 				End If
@@ -883,7 +883,7 @@ Public Class BreastfeedingStatisticsSummary : Inherits CaseLoadReportBase
 
 			For iLoop = iFromLoop To iToLoop
 				If iLoop = iFromLoop Then
-					sSQL = "         SELECT          "
+					sSQL = String.Empty
 				Else
 					sSQL &= "  UNION ALL" & vbCrLf & "        SELECT "
 				End If
