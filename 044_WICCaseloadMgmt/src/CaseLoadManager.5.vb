@@ -41,10 +41,10 @@ Partial Public Class CaseLoadManager
             sb.Append("            WHERE FP.PrescriptionDate BETWEEN '" & startDate & "' AND '" & endDate & "' ")
             sb.Append("              AND FP.FoodPrescriptionTypeID Is Not NULL ")
             If agencyId <> "" AndAlso agencyId <> "ZZZ" Then
-                ' The id is placed into the SQL without quotes, so only letters and digits are
-                ' accepted.
+                ' The id is placed into the SQL as a quoted literal, so only letters and digits
+                ' are accepted.
                 If Not agencyId.All(AddressOf Char.IsLetterOrDigit) Then Throw New ArgumentException("Invalid agency id.", "agencyId")
-                sb.Append("          AND M.AgencyId = " & agencyId & " ")
+                sb.Append("          AND M.AgencyId = '" & agencyId & "' ")
             End If
             sb.Append("            GROUP BY M.AGENCYID, FP.WICStatus, FP.FoodPrescriptionTypeID ")
             ' Hidden agencies are left out here and again in the join to SUB2.
@@ -86,8 +86,10 @@ Partial Public Class CaseLoadManager
             sbStateWide.Append("INNER JOIN (SELECT COUNT(FP.StateWICID) AS AgencyStatusCount, FP.WicStatus as STATUS2 ")
             sbStateWide.Append("            FROM  Member M ")
             sbStateWide.Append("            INNER JOIN FoodPrescription FP ON FP.StateWICID = M.STATEWICID ")
+            sbStateWide.Append("            INNER JOIN Agency A ON M.AgencyId = A.AgencyId ")
             sbStateWide.Append("            WHERE FP.PrescriptionDate BETWEEN '" & startDate & "' AND '" & endDate & "' ")
             sbStateWide.Append("              AND FP.FoodPrescriptionTypeID Is Not NULL ")
+            sbStateWide.Append("              AND A.HiddenAgency = 'N' ")
             sbStateWide.Append("            GROUP BY FP.WICStatus ")
             sbStateWide.Append(") SUB2 ON SUB.STATUS = SUB2.STATUS2 ")
             sbStateWide.Append("INNER JOIN dbo.FOODITEM FI ON FPTI.FOODITEMID = FI.FOODITEMID AND FI.ACTIVE = 'Y' ")
@@ -236,7 +238,6 @@ Partial Public Class CaseLoadManager
             End If
 
             ' Replace the constants in the SQL text with proper values.
-            strSQLText = strSQLText.Replace("STARTCYMDATE1", CYM & "01")
             ' Each STARTCYMDATEn becomes the first day of the fiscal year's nth month, as
             ' yyyyMM01, counted from October.
             strSQLText = strSQLText.Replace("STARTCYMDATE2", WIC.Common.Utilities.MonthAddCYM(CYM, 1) & "01")
@@ -250,6 +251,7 @@ Partial Public Class CaseLoadManager
             strSQLText = strSQLText.Replace("STARTCYMDATE10", WIC.Common.Utilities.MonthAddCYM(CYM, 9) & "01")
             strSQLText = strSQLText.Replace("STARTCYMDATE11", WIC.Common.Utilities.MonthAddCYM(CYM, FiscalYearChangeMonth) & "01")
             strSQLText = strSQLText.Replace("STARTCYMDATE12", WIC.Common.Utilities.MonthAddCYM(CYM, 11) & "01")
+            strSQLText = strSQLText.Replace("STARTCYMDATE1", CYM & "01")
             ' Each FFCYMnn becomes the yyyyMM of the fiscal year's nth month.
             strSQLText = strSQLText.Replace("FFCYM01", CYM)
             strSQLText = strSQLText.Replace("FFCYM02", WIC.Common.Utilities.MonthAddCYM(CYM, 1))
