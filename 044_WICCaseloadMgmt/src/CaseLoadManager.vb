@@ -91,7 +91,7 @@ Partial Public Class CaseLoadManager
             ' ParticipationCYM is a YYYYMM number. The first four digits become the year and
             ' the fifth and sixth the month, giving the first day of that month, YYYY-MM-01.
             _StrBuilder.Append("                CAST(CONVERT(VARCHAR,left(F.ParticipationCYM,4))+ '-' + Substring(CONVERT(VARCHAR,F.ParticipationCYM),5,2) + '-' + '01'   AS DATE)       AS PartStartDate1," + vbCrLf)
-            _StrBuilder.Append("                CAST(CONVERT(VARCHAR,left(F2.ParticipationCYM,4))+ '-' + Substring(CONVERT(VARCHAR,F.ParticipationCYM),5,2) + '-' + '01'   AS DATE)  AS PartStartDate2," + vbCrLf)
+            _StrBuilder.Append("                CAST(CONVERT(VARCHAR,left(F2.ParticipationCYM,4))+ '-' + Substring(CONVERT(VARCHAR,F2.ParticipationCYM),5,2) + '-' + '01'   AS DATE)  AS PartStartDate2," + vbCrLf)
             _StrBuilder.Append("                F.Gender1," + vbCrLf)
             _StrBuilder.Append("                F.DateOfBirth1," + vbCrLf)
             ' Statuses B, P and N always get a blank foster value. Any other status reports
@@ -118,7 +118,7 @@ Partial Public Class CaseLoadManager
             _StrBuilder.Append("                F2.PartServiceSiteID            AS ServiceSite2," + vbCrLf)
             _StrBuilder.Append("                F.StateWICID2," + vbCrLf)
             _StrBuilder.Append("                M2.WICStatus                AS WICStatus2," + vbCrLf)
-            _StrBuilder.Append("                F.ParticipationCYM          AS ParticipationCYM2," + vbCrLf)
+            _StrBuilder.Append("                F2.ParticipationCYM         AS ParticipationCYM2," + vbCrLf)
             _StrBuilder.Append("                C2.CertEffectiveDate        AS CertEffectiveDate2," + vbCrLf)
             _StrBuilder.Append("                F.Gender2," + vbCrLf)
             _StrBuilder.Append("                F.DateOfBirth2," + vbCrLf)
@@ -170,20 +170,20 @@ Partial Public Class CaseLoadManager
             _StrBuilder.Append("                 WHERE" & vbTab & vbTab & "CertEffectiveDate IS NOT NULL" & vbCrLf)
             _StrBuilder.Append("                 GROUP BY   StateWICID)         C2  ON  F.StateWICID2                         = C2.StateWICID" + vbCrLf)
             _StrBuilder.Append("LEFT JOIN        AnthropContact                  AN2 ON  F.StateWICID2                         = AN2.StateWICID" + vbCrLf)
-            ' F2 is the mirror row of F, with the two StateWICIDs swapped. A pair is returned
-            ' only when both directions exist in DuplicateEnrollParticipation, and each such
-            ' pair comes back twice, once from each side.
-            _StrBuilder.Append("JOIN             DuplicateEnrollParticipation F2 ON F.STATEWICID1 =F2.STATEWICID2  and F.STATEWICID2 =F2.STATEWICID1  ")
             _StrBuilder.Append("                                                    AND (SELECT MAX(B.MeasurementDate)" + vbCrLf)
             _StrBuilder.Append("                                                         FROM   AnthropContact B" + vbCrLf)
             _StrBuilder.Append("                                                         WHERE  M2.StateWICID = B.StateWICID) = AN2.MeasurementDate" + vbCrLf)
+            ' F2 is the mirror row of F, with the two StateWICIDs swapped. A pair is returned
+            ' only when both directions exist in DuplicateEnrollParticipation, and each such
+            ' pair comes back twice, once from each side.
+            _StrBuilder.Append("JOIN             DuplicateEnrollParticipation F2 ON F.STATEWICID1 =F2.STATEWICID2  and F.STATEWICID2 =F2.STATEWICID1  " + vbCrLf)
             _StrBuilder.Append("WHERE      " + vbCrLf)
             ' Month-end mode adds a match on PartCYMLastReported and orders newest reported
             ' first within each agency. YearMonth goes into the SQL text as an integer, and
             ' its default of 0 is used as is if the caller leaves it out.
             If FromMonthEnd = True Then
                 _StrBuilder.Append("              (F.PartInvestigationCD IS  NULL OR F2.PartInvestigationCD  IS NULL) " + vbCrLf)
-                _StrBuilder.Append(" OR          F.PartCYMLastReported= " & YearMonth & vbCrLf)
+                _StrBuilder.Append(" AND         F.PartCYMLastReported= " & YearMonth & vbCrLf)
                 _StrBuilder.Append(" AND              (F.PARTAgencyID  IS NOT NULL AND  F2.PARTAgencyID IS NOT NULL)  " + vbCrLf)
                 ' PARTAgencyID is cast to an integer so agencies sort numerically. A
                 ' non-numeric agency id makes the whole query fail.
