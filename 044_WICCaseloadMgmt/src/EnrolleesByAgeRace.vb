@@ -116,6 +116,7 @@ Public Class EnrolleesByAgeRace
 			' A month-end run always reports both agency and state.
 			If mInvokedFrom = InvokedFromTypeEnum.Monthend Then
 				ReportBy = StateOfficeReportEnum.ReportByAll
+				msReportBy = giRPT_BY_ALL
 			End If
 
 			' A month-end run takes its dates from process control. Otherwise the federal
