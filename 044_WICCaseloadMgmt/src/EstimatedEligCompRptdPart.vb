@@ -40,6 +40,7 @@ Public Class EstimatedEligCompRptdPart : Inherits CaseLoadReportBase
     '' Report variables
     ''******************************
     Private msSelectedCCYYMM As String
+    Private msTempTable As String
     Private msPrinter As String
     Private miReportDest As Integer
     Private msReportLocation As String
@@ -91,6 +92,8 @@ Public Class EstimatedEligCompRptdPart : Inherits CaseLoadReportBase
     ''' <remarks></remarks>
     Public Function GetReportData() As ReportData
 
+        Dim bTableCreated As Boolean = False
+
         Try
 
 
@@ -123,26 +126,33 @@ Public Class EstimatedEligCompRptdPart : Inherits CaseLoadReportBase
                 msFedYear_CCYY = CStr(CDbl(Left(msFedStart_CCYYMM, 4)) + 1)
             End If
 
-            Call CreateTempTable("Case028")
-            Call InsertPtyRecords("dbo.Case028")
-            Call UpdatePtyRecords("dbo.Case028")
-            Call InsertStsRecords("dbo.Case028")
-            Call InsertRbtRecords("dbo.Case028")
+            ' Each run fills its own table, so runs at the same time do not share one.
+            msTempTable = "Case028_" & Guid.NewGuid().ToString("N")
+            Call CreateTempTable(msTempTable)
+            bTableCreated = True
+            Call InsertPtyRecords("dbo." & msTempTable)
+            Call UpdatePtyRecords("dbo." & msTempTable)
+            Call InsertStsRecords("dbo." & msTempTable)
+            Call InsertRbtRecords("dbo." & msTempTable)
             ' UpdateStsRecords must stay after InsertRbtRecords: its infant update also fills
             ' the rows with WICStatus '1' and '2', and those rows only exist once
             ' InsertRbtRecords has run. UpdatePtyRecords touches only Type 1 rows, so it only
             ' needs InsertPtyRecords before it.
-            Call UpdateStsRecords("dbo.Case028")
+            Call UpdateStsRecords("dbo." & msTempTable)
 
             mReportData.SetReportParameters(CreateReportParameters)
             mReportData.SetReportData(GetDataSet())
             ' Dropped only after GetDataSet has read the rows.
-            DBHelper.ExecuteNonQuery("Drop table dbo.Case028")
+            DBHelper.ExecuteNonQuery("Drop table dbo." & msTempTable)
+            bTableCreated = False
             Return mReportData
 
         Catch myException As Exception
             Throw myException
         Finally
+            If bTableCreated Then
+                DBHelper.ExecuteNonQuery("Drop table dbo." & msTempTable)
+            End If
             If DBHelper.inTransaction = False Then
                 If DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                     DBHelper.DatabaseConnection.Close()
@@ -1170,7 +1180,7 @@ Public Class EstimatedEligCompRptdPart : Inherits CaseLoadReportBase
             Dim row As DataRow
             Dim row2 As DataRow
 
-            ds = DBHelper.ExecuteDataSet("SELECT * FROM dbo.CASE028")
+            ds = DBHelper.ExecuteDataSet("SELECT * FROM dbo." & msTempTable)
             ds.Tables(0).TableName = "RptdParticEstEligible_ttx"
             mReportData.ReportName = msREPORT_NAME
 
