@@ -194,6 +194,7 @@ Public Class MinorityHealthSurvey
         oManager = Nothing
 
         'Create temp table and return the table name
+        Try
         If Len(sTempTable) > 0 Then
 
             'Insert all records into temp table
@@ -206,8 +207,10 @@ Public Class MinorityHealthSurvey
 
         End If
 
+        Finally
         'Drop the temp table
         DropTable(sTempTable)
+        End Try
         Return mReportData
 
     End Function
