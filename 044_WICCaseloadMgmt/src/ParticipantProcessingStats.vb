@@ -116,12 +116,8 @@ Public Class ParticipantProcessingStats
             End If
 
             ' Case030 and Case031 are dbo tables, so they survive the connection close after each
-            ' step. Every run against the same database uses the same two tables.
-            msTempTable2 = "DBO.Case030"
-
-            ' SELECT ... INTO fails when the table already exists, so each work table is dropped
-            ' before it is rebuilt.
-            DropTable("Case030")
+            ' step. Each run has its own two tables, dropped when the run ends.
+            msTempTable2 = "DBO.Case030_" & Guid.NewGuid().ToString("N")
 
             If Len(msTempTable2) > 0 Then
 
@@ -129,10 +125,8 @@ Public Class ParticipantProcessingStats
                 ' it as T to get one row per agency or site per sort code.
                 Insert_SortCode_Records()
 
-                msTempTable = "dbo.Case031"
-
-                ' Case031 is dropped here and recreated by the first Q1 pass.
-                DropTable("Case031")
+                ' Case031 is created by the first Q1 pass.
+                msTempTable = "dbo.Case031_" & Guid.NewGuid().ToString("N")
                 If Len(msTempTable) Then
 
                     InsertRecords()
@@ -153,6 +147,8 @@ Public Class ParticipantProcessingStats
         Catch ex As System.Exception
             Throw ex
         Finally
+            If msTempTable2 <> "" Then DropTable(Trim(Replace(msTempTable2, "DBO.", "")))
+            If msTempTable <> "" Then DropTable(Trim(Replace(msTempTable, "dbo.", "")))
             ' Each step closes the connection when no transaction is open.
             If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                 DBHelper.DatabaseConnection.Close()
@@ -623,6 +619,10 @@ Public Class ParticipantProcessingStats
 
                             sSQL = sSQL & Space(10) & "AND       S.AgencyID      = '" & SqlQuote(SelectedAgencyId) & "'" & vbCrLf
                             sSQL = sSQL & Space(10) & "AND       S.ServiceSiteID = '" & SqlQuote(SelectedServiceSiteId) & "'" & vbCrLf
+
+                        ElseIf Len(SelectedAgencyId) > 0 Then
+
+                            sSQL = sSQL & Space(10) & "AND       S.AgencyID      = '" & SqlQuote(SelectedAgencyId) & "'" & vbCrLf
 
                         End If
 
@@ -1759,6 +1759,10 @@ Public Class ParticipantProcessingStats
                         sSQL = sSQL & Space(12) & "AND      S.AgencyID      = '" & SqlQuote(SelectedAgencyId) & "'" & vbCrLf
                         sSQL = sSQL & Space(12) & "AND      S.ServiceSiteID = '" & SqlQuote(SelectedServiceSiteId) & "'" & vbCrLf
 
+                    ElseIf Len(SelectedAgencyId) > 0 Then
+
+                        sSQL = sSQL & Space(12) & "AND      S.AgencyID      = '" & SqlQuote(SelectedAgencyId) & "'" & vbCrLf
+
                     End If
 
                 Case enReportOrder.roAgency
@@ -1899,7 +1903,7 @@ Public Class ParticipantProcessingStats
             Dim i As Integer
 
             ' This ORDER BY sets the row order the report receives.
-            sSQL = "SELECT * FROM dbo.CASE031 ORDER BY AgencyID, SvcSiteID, SortCode"
+            sSQL = "SELECT * FROM " & msTempTable & " ORDER BY AgencyID, SvcSiteID, SortCode"
             loDs = DBHelper.ExecuteDataSet(sSQL)
 
             loDs.Tables(0).TableName = "ParticProcessingStatistics_ttx"
