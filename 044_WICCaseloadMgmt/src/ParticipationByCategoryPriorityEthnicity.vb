@@ -131,8 +131,8 @@ Public Class ParticipationByCategoryPriorityEthnicity
                 msFedYear_CCYY = CDbl(Left(msFedStart_CCYYMM, 4)) + 1
             End If
 
-            ' Every call uses this same table name; it is not unique per run.
-            tempTable = "dbo.CASE020"
+            ' Each call uses its own table name, so runs at the same time do not share a table.
+            tempTable = "dbo.CASE020_" & Guid.NewGuid().ToString("N")
 
             'build report output table
             DropTable(Trim(Replace(tempTable, "dbo.", "")))
@@ -155,8 +155,8 @@ Public Class ParticipationByCategoryPriorityEthnicity
             Throw ex
         Finally
             ' Runs whether or not an earlier step threw, and also after DropTempTable has already
-            ' been called on success.
-            DropTable(tempTable)
+            ' been called on success. DropTable takes the name without the schema prefix.
+            DropTable(Trim(Replace(tempTable, "dbo.", "")))
         End Try
 
     End Function
