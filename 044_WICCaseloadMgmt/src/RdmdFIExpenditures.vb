@@ -22,6 +22,7 @@ Public Class RdmdFIExpenditures
     Public Const giRPT_BY_ALL As Integer = 3
 
     Private msSelectedCCYYMM As String
+    Private msTempTable As String
     Private msPrinter As String
     Private miReportDest As Integer
     Private msReportLocation As String
@@ -86,21 +87,18 @@ Public Class RdmdFIExpenditures
                 msFedStart_CCYYMM = WIC.Common.Utilities.DetermineFedStartCCYYMM(msFedStartDate, mSelectedYearMonth)
             End If
 
-            sTempTable = "dbo.Case016"
-
-            'drop temp table
-            DropTable(Trim(Replace(sTempTable, "dbo.", "")))
+            ' Each run fills its own table, so runs at the same time do not share one.
+            sTempTable = "dbo.Case016_" & Guid.NewGuid().ToString("N")
+            msTempTable = sTempTable
 
             ' With no month-end date, nothing is built and the report data is returned without
             ' parameters or rows being set.
             If (Len(sTempTable) > 0 And msMonthEndDate <> "") Then
                 ' Order matters here. The table must exist before GetDataSet reads it, and it is
-                ' dropped only after the rows are copied out. If a step throws, the table remains
-                ' until the drop above runs on the next call.
+                ' dropped only after the rows are copied out, below, also when a step throws.
                 iNumberOfRec = InsertRecords(sTempTable)
                 mReportData.SetReportParameters(CreateReportParameters)
                 mReportData.SetReportData(GetDataSet)
-                DBHelper.ExecuteNonQuery("Drop table " & sTempTable)
             End If
 
             Return mReportData
@@ -108,6 +106,7 @@ Public Class RdmdFIExpenditures
         Catch ex As Exception
             Throw ex
         Finally
+            If msTempTable <> "" Then DropTable(Trim(Replace(msTempTable, "dbo.", "")))
             ' The shared connection is closed only when no transaction is open, so a caller's
             ' transaction keeps its connection.
             If Not DBHelper.inTransaction Then
@@ -455,9 +454,8 @@ Public Class RdmdFIExpenditures
         Dim ctr As Integer
 
         Try
-            ' Reads the table that InsertRecords created. The name is written out here, so it must
-            ' match sTempTable in GetReportData.
-            dsData = DBHelper.ExecuteDataSet("SELECT * FROM dbo.CASE016")
+            ' Reads the table that InsertRecords created.
+            dsData = DBHelper.ExecuteDataSet("SELECT * FROM " & msTempTable)
             dsData.Tables(0).TableName = "RedeemedFIExpenditure_ttx"
             mReportData.ReportName = msREPORT_NAME
 
@@ -480,124 +478,124 @@ Public Class RdmdFIExpenditures
 
             dc = New DataColumn
             dc.ColumnName = "OctDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "NovDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "DecDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "JanDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "FebDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
 
             dc = New DataColumn
             dc.ColumnName = "MarDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "AprDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "MayDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "JunDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "JulDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "AugDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "SepDol"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             'Currency divided by 1000
             dc = New DataColumn
             dc.ColumnName = "OctDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "NovDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "DecDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "JanDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "FebDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "MarDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "AprDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "MayDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "JunDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "JulDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "AugDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             dc = New DataColumn
             dc.ColumnName = "SepDolT"
-            dc.DataType = System.Type.GetType("System.Int32")
+            dc.DataType = System.Type.GetType("System.Decimal")
             tblNewData.Columns.Add(dc)
 
             'Count
