@@ -71,16 +71,17 @@ Public Class RdmdParticipationHiRiskPriorityGoal
     Public Function GetReportData() As WIC.Reporting.ReportData
         PopulateDateValues()               ' populate date variables with selected date values
 
-        ' Every run uses the same fixed table name.
-        mTempTable = TempTableName
-        ' execute drop of temp tables in the event a prior report attempt had some problems
-        DropTable(mTempTable)
-        CreateReport()
+        ' Each run uses its own table name, built from the fixed prefix.
+        mTempTable = TempTableName & "_" & Guid.NewGuid().ToString("N")
+        Try
+            CreateReport()
 
-        mReportData.SetReportParameters(CreateReportParameters())
-        mReportData.SetReportData(GetDataset())
-        ' execute drop of temp tables
-        DropTable(mTempTable)
+            mReportData.SetReportParameters(CreateReportParameters())
+            mReportData.SetReportData(GetDataset())
+        Finally
+            ' execute drop of temp tables, also after a failed step
+            DropTable(mTempTable)
+        End Try
 
         Return mReportData
 
@@ -208,7 +209,7 @@ Public Class RdmdParticipationHiRiskPriorityGoal
                         End If
                         sSQL = sSQL & "FROM" & vbCrLf
                         sSQL = sSQL & "(" & vbCrLf
-                        ' The state block groups the inner rows by priority and estimate. The
+                        ' The state block groups the inner rows by agency, priority and estimate. The
                         ' outer query then collapses them to one row per priority, with the fixed
                         ' AgencyID 'ZZZ' and a blank name.
                         sSQL = sSQL & "SELECT      'ZZZ'" & Space(64) & "AS AgencyID," & vbCrLf
@@ -301,6 +302,8 @@ Public Class RdmdParticipationHiRiskPriorityGoal
                 If ii = 1 Then
                     sSQL = sSQL & "A.AgencyID," & vbCrLf
                     sSQL = sSQL & "            A.Name," & vbCrLf & "            "
+                Else
+                    sSQL = sSQL & "C.AgencyID," & vbCrLf & "            "
                 End If
                 sSQL = sSQL & "C.Priority," & vbCrLf
                 sSQL = sSQL & "            CASE" & vbCrLf
