@@ -47,6 +47,7 @@ Public Class RdmdParticipationPrioritySummary
     Private msReportBy As String
 
     Private mReportData As New ReportData
+    Private msTempTable As String
     Private mSelectedAgencyId As String
 
     Public Property SelectedAgencyId() As String
@@ -94,9 +95,10 @@ Public Class RdmdParticipationPrioritySummary
                 msFedStart_CCYYMM = DetermineFedStartCCYYMM(msFedStartDate, mSelectedYearMonth)
             End If
 
-            Dim sTempTable As String = "dbo.Case023"
+            Dim sTempTable As String = "dbo.Case023_" & Guid.NewGuid().ToString("N")
+            msTempTable = sTempTable
             Dim iCount As Integer
-            ' Any table left by an earlier run is dropped, since SELECT INTO fails when the
+            ' Any existing table of this name is dropped, since SELECT INTO fails when the
             ' table already exists. DropTable takes the name without the schema prefix.
             DropTable(Trim(Replace(sTempTable, "dbo.", "")))
 
@@ -115,8 +117,6 @@ Public Class RdmdParticipationPrioritySummary
                 ' GetDataSet must run before the table is dropped below, because it reads its
                 ' rows from that table.
                 mReportData.SetReportData(GetDataSet())
-
-                DBHelper.ExecuteNonQuery("Drop table " & sTempTable)
             End If
 
             Return mReportData
@@ -124,6 +124,8 @@ Public Class RdmdParticipationPrioritySummary
         Catch ex As Exception
             Throw ex
         Finally
+            ' The run's table is dropped here, also after a failed step.
+            If msTempTable <> "" Then DropTable(Trim(Replace(msTempTable, "dbo.", "")))
             ' The connection is left open while a transaction is active, so the caller's
             ' transaction keeps it.
             If DBHelper.inTransaction = False AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
@@ -448,7 +450,7 @@ Public Class RdmdParticipationPrioritySummary
     Private Function GetDataSet() As DataSet
 
         Try
-            Dim ds As DataSet = DBHelper.ExecuteDataSet("SELECT * FROM dbo.CASE023")
+            Dim ds As DataSet = DBHelper.ExecuteDataSet("SELECT * FROM " & msTempTable)
             ds.Tables().Item(0).TableName = "RedeemedParticPriority_ttx"
 
             mReportData.ReportName = msREPORT_NAME
