@@ -64,9 +64,9 @@ Public Class USDADataItem
     Private mWeightInPounds As String
     Private mHeightInInches As String
     ''' <summary>
-    ''' This Integer field backs a String property. See WeightInOunces for how values convert.
+    ''' This String field backs a String property. Values are kept as set.
     ''' </summary>
-    Private mWeightInOunces As Integer
+    Private mWeightInOunces As String
     Private mHeightInEighths As String
     Private mMeasurementDate As String
     Private mIsCurrentlyBreastfed As Integer
@@ -453,9 +453,8 @@ Public Class USDADataItem
     End Property
 
     ''' <summary>
-    ''' This String property sits over an Integer field. Getting 12 returns "12". Setting "12"
-    ''' stores 12. Setting "12.5" stores 12 and "13.5" stores 14, since rounding goes to even.
-    ''' Setting "" or non-numeric text throws InvalidCastException.
+    ''' This String property sits over a String field. The text is stored and returned as set,
+    ''' including blank or fractional values.
     ''' </summary>
     Public Property WeightInOunces() As String
         Get
@@ -820,7 +819,7 @@ Public Class USDADataItem
         mHemoglobin = ""
         mHematocrit = ""
         mWeightInPounds = ""
-        ' The Integer field starts at 0. WeightInOunces reads "0" on a new item, while
+        ' The field starts at "0". WeightInOunces reads "0" on a new item, while
         ' WeightInPounds reads "".
         mWeightInOunces = 0
         mHeightInInches = ""
