@@ -65,6 +65,7 @@ Public Class UnduplicatedEnrollmentYearlyFederal
     Private Const USERNAME As String = "USERNAME"
 
     Public Function GetReportData() As WIC.Reporting.ReportData
+        Dim bTableCreated As Boolean = False
         Try
 
             PopulateDateValues()
@@ -97,16 +98,20 @@ Public Class UnduplicatedEnrollmentYearlyFederal
             ' BuildUnduplicatedSql creates this table with SELECT INTO, and GetDataSet reads it.
             ' SELECT INTO fails if the table already exists, so it is dropped after the data is
             ' read.
-            sTempTable = "dbo.CASE002"
+            sTempTable = "dbo.CASE002_" & Guid.NewGuid().ToString("N")
             Call BuildUnduplicatedSql(sTempTable)
+            bTableCreated = True
             mReportData.SetReportParameters(CreateReportParameters)
             mReportData.SetReportData(GetDataSet)
 
-            ' Must run after GetDataSet, which reads the table.
-            DropTemptable()
             Return mReportData
         Catch ex As Exception
             Throw ex
+        Finally
+            ' Must run after GetDataSet, which reads the table.
+            If bTableCreated Then
+                DropTemptable()
+            End If
         End Try
     End Function
 
