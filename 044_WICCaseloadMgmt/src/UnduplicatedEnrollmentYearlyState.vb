@@ -29,6 +29,7 @@ Public Class UnduplicatedEnrollmentYearlyState
     Private msAgency As String
     Private msServiceSite As String
     Private msReportBy As String
+    Private msTempTable As String
     Private mReportData As New ReportData
 
 
@@ -90,7 +91,7 @@ Public Class UnduplicatedEnrollmentYearlyState
             msMonthEndDate = mMonthEndDate
             msCurr_CCYYMM = mProcessControl.CurrentMonthEndDateYYYYMM
             msStateStartDate = mProcessControl.StateCurrentYearStartDate
-            msStateStart_CCYYMM = mProcessControl.StateStartMMDD
+            msStateStart_CCYYMM = CStr(DateAndTime.Year(msStateStartDate)) & CStr(DateAndTime.Month(msStateStartDate)).PadLeft(2, "0"c)
             msStateYear_CCYY = mProcessControl.StateYear
         Else
 
@@ -104,13 +105,16 @@ Public Class UnduplicatedEnrollmentYearlyState
 
         End If
 
-        ' The order matters. The SELECT ... INTO creates dbo.CASE001, GetDataSet reads it, and
-        ' DropTemptable removes it. SELECT ... INTO fails when the table already exists, so
-        ' the drop has to run before the next report is built.
-        BuildUnduplicatedSql("dbo.CASE001")
-        mReportData.SetReportParameters(CreateReportParameters())
-        mReportData.SetReportData(GetDataSet)
-        DropTemptable()
+        ' The order matters. The SELECT ... INTO creates this run's own table, GetDataSet reads
+        ' it, and DropTemptable removes it, also when a later step fails.
+        msTempTable = "dbo.CASE001_" & Guid.NewGuid().ToString("N")
+        BuildUnduplicatedSql(msTempTable)
+        Try
+            mReportData.SetReportParameters(CreateReportParameters())
+            mReportData.SetReportData(GetDataSet)
+        Finally
+            DropTemptable()
+        End Try
         Return mReportData
 
     End Function
@@ -310,7 +314,7 @@ Public Class UnduplicatedEnrollmentYearlyState
         ' The column names from the RS are the display text on the report. 
         Dim dsUndupEnroll_tt As DataSet
         Try
-            dsUndupEnroll_tt = DBHelper.ExecuteDataSet("SELECT * FROM dbo.CASE001")
+            dsUndupEnroll_tt = DBHelper.ExecuteDataSet("SELECT * FROM " & msTempTable)
             dsUndupEnroll_tt.Tables(0).TableName = "UndupEnrollmentSt_ttx"  ' The table name MUST match the field name in the RPT. 
             mReportData.ReportName = msREPORT_NAME  'Set at the base level within the parameters
 
@@ -483,7 +487,7 @@ Public Class UnduplicatedEnrollmentYearlyState
         Dim sSQL As String          'SQL for dropping the temporary table
 
         Try
-            sSQL = "DROP TABLE dbo.CASE001"
+            sSQL = "DROP TABLE " & msTempTable
             DBHelper.ExecuteNonQuery(sSQL)
 
             Exit Sub
