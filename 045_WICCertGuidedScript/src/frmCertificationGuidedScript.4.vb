@@ -176,6 +176,8 @@ Partial Public Class frmCertificationGuidedScript
                 mParticipant.CertHistoryControl.IsHealthInfoEntered = isHealthInfoEntered
                 RefreshIcons()
                 LoadRiskFactors()
+                frmCertStep.Participant = mParticipant
+                frmCertStep.OrgParticipant = mParticipant.Copy()
 
             End If
 
@@ -283,6 +285,7 @@ Partial Public Class frmCertificationGuidedScript
                     LoadRiskFactors()
                 End If
                 mIsInvokedFromEndCert = False
+                frmCertStep.Dispose()
                 ' Tests the argument rather than frmCertStep.CertificationStep. If the user's
                 ' ineligibility choice is "O", the form closes here, skipping the new baseline and
                 ' SetFormHeader.
