@@ -98,7 +98,7 @@ Partial Public Class frmCertificationGuidedScript
                 ' Risk factors are fetched again from the service after the step, so later steps
                 ' see the ones the contacts produced. This happens only when at least one contact
                 ' exists.
-                If (mParticipant.VenaContacts.Count > 0) Then
+                If (Not mParticipant.VenaContacts Is Nothing AndAlso mParticipant.VenaContacts.Count > 0) Then
                     mParticipant.CertificationRiskFactors = ServiceAgents.Instance.ParticipantServicesAgent().GetCertificationRiskFactors(mParticipant.Certification.CertificationId)
                 End If
 
@@ -133,8 +133,8 @@ Partial Public Class frmCertificationGuidedScript
                     .StateWicId = mParticipant.Member.StateWicId
                     If Not mParticipant.Certification Is Nothing Then
                         .CertificationId = mParticipant.Certification.CertificationId
+                        .WicStatusCode = mParticipant.Certification.WicStatusCode
                     End If
-                    .WicStatusCode = mParticipant.Certification.WicStatusCode
                     .DateOfBirth = mParticipant.Member.DateOfBirth
                     .CertificationRiskFactors = certRiskFactors
                 End With
@@ -261,6 +261,7 @@ Partial Public Class frmCertificationGuidedScript
                         certHstMgr.UpdateCertHistory(mParticipant, CertStepType.SOAPNotes, CertificationStepTypeEnum.SOAPNotes, True)
                     End If
                 End With
+                ofrmCreateHealthNote.Dispose()
 
             Else
                 MsgBox(mResourceManager.GetString(5001).Replace("#MSG#", NoPermissionForSoapNote), _
@@ -300,6 +301,7 @@ Partial Public Class frmCertificationGuidedScript
                     ' OK.
                     certHstMgr.UpdateCertHistory(mParticipant, CertStepType.EBTHouseholdDemographics, CertificationStepTypeEnum.EBTHouseholdDemographics, True)
                 End If
+                ofrmEBTHouseholdDemo.Dispose()
             Else
                 MsgBox(mResourceManager.GetString(5001).Replace("#MSG#", "access EBT Household Demographics."), _
               MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, MessageBoxCaption)
