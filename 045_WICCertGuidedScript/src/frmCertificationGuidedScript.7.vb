@@ -169,10 +169,11 @@ Partial Public Class frmCertificationGuidedScript
                 Else
                     mUserSelection = "C"
                 End If
+                dlg.Dispose()
 
 
                 'UAT-4059
-                If BusinessRules.GetClnCaptureStaffSignature Then
+                If mUserSelection = "O" AndAlso BusinessRules.GetClnCaptureStaffSignature Then
                     dlgcaptureStaffESign = New frmCaptureStaffESignature()
                     dlgcaptureStaffESign.CertificationId = mParticipant.Certification.CertificationId
                     dlgcaptureStaffESign.ShowDialog()
@@ -201,6 +202,7 @@ Partial Public Class frmCertificationGuidedScript
                 ' dialog with that code on the next pass. This is the only path that returns True;
                 ' every other path returns the Boolean default, False.
                 Me.Participant.Certification.IneligibleReasonCode = ""
+                dlg.Dispose()
                 Return True
             End If
 
@@ -232,7 +234,7 @@ Partial Public Class frmCertificationGuidedScript
 
                 'Need to check waiting list criteria before calling the certify form if not eligible for vouchers
                 'Otherwise user gets warned of vouchers available before getting a chance to exit out if not eligible for vouchers.
-                If WIC.ServiceAgents.Instance.ParticipantServicesAgent.VerifyWaitingListCriteria(Me.Participant.Certification.WicStatusCode, Me.Participant.Member.DateOfBirth, Me.Participant.Member.HasVocDocument, Me.Participant.Member.StateWicId) Then
+                If GetMaximumPriority() <> 0 AndAlso WIC.ServiceAgents.Instance.ParticipantServicesAgent.VerifyWaitingListCriteria(Me.Participant.Certification.WicStatusCode, Me.Participant.Member.DateOfBirth, Me.Participant.Member.HasVocDocument, Me.Participant.Member.StateWicId) Then
                     '5262 - Maximum Priority assigned to the participant should be displayed on the certification screen
                     '==============================================================================
                     If Not Me.Participant.Certification Is Nothing Then
@@ -513,9 +515,9 @@ Partial Public Class frmCertificationGuidedScript
                         Next
                     Next
 
-                    ' A blank priority falls back to "6", so the comparison below always has a
-                    ' value to compare.
-                    If Me.Participant.Certification.AssignedPriorityCode = "" Then
+                    ' A blank or "0" priority falls back to "6", so the comparison below always
+                    ' has a value to compare.
+                    If Me.Participant.Certification.AssignedPriorityCode = "" OrElse Me.Participant.Certification.AssignedPriorityCode = "0" Then
                         Me.Participant.Certification.AssignedPriorityCode = "6"
                     End If
 
@@ -539,6 +541,7 @@ Partial Public Class frmCertificationGuidedScript
                     ElseIf frmcert.DialogResult = System.Windows.Forms.DialogResult.Cancel Then
                         ' Cancel leaves this form open and skips signature capture and the
                         ' household member step.
+                        frmcert.Dispose()
                         Exit Sub
                     End If
 
@@ -551,6 +554,7 @@ Partial Public Class frmCertificationGuidedScript
                         dlgCaptureSignature.StateWicId = mParticipant.Member.StateWicId
                         dlgCaptureSignature.CertificationId = mParticipant.Certification.CertificationId
                         dlgCaptureSignature.ShowDialog()
+                        dlgCaptureSignature.Dispose()
 
                         'UAT-4059
                         If BusinessRules.GetClnCaptureStaffSignature Then
@@ -622,6 +626,7 @@ Partial Public Class frmCertificationGuidedScript
                         Me.CloseParticipantFolder = True 'UAT 1268
                         Me.Close()
                     End If
+                    schfrmSelectOtherMember.Dispose()
                     Exit Sub
                 End If
 
@@ -798,7 +803,10 @@ Partial Public Class frmCertificationGuidedScript
         Dim participantAgeCategory As AgeCategory
         participantAgeCategory = GetAgeCategory(Me.Participant.Member.WicStatusCode, Me.Participant.Member.DateOfBirth)
 
-        Dim ageCategoryCode As String = participantAgeCategory.AgeCategoryId
+        Dim ageCategoryCode As String = String.Empty
+        If Not participantAgeCategory Is Nothing Then
+            ageCategoryCode = participantAgeCategory.AgeCategoryId
+        End If
         participantAgeCategory = Nothing
         Dim bloodworkAnemiaFound As Boolean = False
         Dim cutoff As New AnemiaCutoff
