@@ -617,6 +617,7 @@ Partial Public Class frmCertificationGuidedScript
         Try
             Dim about As New Windows.Common.frmAbout()
             about.ShowDialog()
+            about.Dispose()
             about = Nothing
 
         Catch ex As Exception
@@ -752,6 +753,7 @@ Partial Public Class frmCertificationGuidedScript
             If (Common.Utilities.ApplicationMode = Common.Utilities.ApplicationModeType.SRO) Then
                 Dim reporting As New Windows.Participant.frmStateOfficeReportList()
                 reporting.ShowDialog()
+                reporting.Dispose()
             Else
                 Dim selectReports As New Windows.Participant.frmGenerateReports()
                 selectReports.ShowDialog()
