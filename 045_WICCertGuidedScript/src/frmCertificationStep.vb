@@ -156,8 +156,8 @@ Public Class frmCertificationStep
     ''' <summary>
     ''' AlignControl hides OK and Cancel on the Close-only steps, so this handler is where their
     ''' edits are taken from the step control and cert history is recorded. Steps with no Case here
-    ''' close without saving anything. DialogResult is set to OK for every close that reaches this
-    ''' branch. Exceptions are reported and not rethrown.
+    ''' close without saving anything. DialogResult is set to OK for every close of a Close-only
+    ''' step that reaches this branch. Exceptions are reported and not rethrown.
     ''' </summary>
     Private Sub frmCertificationStep_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         'this event used to save data because breaking fcn else changes lost for certain fields when exiting w/out clicking OK button.  Ex:  p / p / b
@@ -193,6 +193,8 @@ Public Class frmCertificationStep
                         If mParticipant.CertHistoryControl.CertHistoryType = Enums.CGSMode.Certification Then
                             CertHistoryMgr.UpdateCertHistory(mParticipant, CertStepType.FoodPrescription, CertificationStepTypeEnum.FoodPrescription, True)
                         End If
+                    Case CertificationStepTypeEnum.Demographics, CertificationStepTypeEnum.HealthInfo, CertificationStepTypeEnum.ReferralsOtherPrograms
+                        Return
                 End Select
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
@@ -966,8 +968,10 @@ Public Class frmCertificationStep
         'Change the prescription only if one of the following scenarios happens.
         '1.When the BF Amount code for the infant has changed from BFA not EBF to EBf.
         '2.When the BF Amount code for the infant has changed from EBF to BFA not EBF.
-        If Not mOriginalBFCode Is Nothing AndAlso mOriginalBFCode.Trim.Length > 0 AndAlso _
-            mOriginalBFCode = Me.Participant.Child.AmountBreastfeedingCode Then
+        If (Not mOriginalBFCode Is Nothing AndAlso mOriginalBFCode.Trim.Length > 0 AndAlso _
+            mOriginalBFCode = Me.Participant.Child.AmountBreastfeedingCode) OrElse _
+            ((mOriginalBFCode Is Nothing OrElse mOriginalBFCode.Trim.Length = 0) AndAlso _
+            Trim(Me.Participant.Child.AmountBreastfeedingCode).Length = 0) Then
             Exit Sub
         End If
 
