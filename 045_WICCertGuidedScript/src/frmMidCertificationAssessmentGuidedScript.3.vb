@@ -321,6 +321,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                     ' The accepted state becomes the new baseline, so a later Cancel reverts to
                     ' this point rather than an earlier one.
                     mOriginalParticipant = mParticipant.Copy()
+                    .Dispose()
                 End If
                 ' Cleared after any OK so the pending-certification removal is requested at most
                 ' once.
