@@ -149,7 +149,8 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
             Else
                 mUserSelection = "C"
             End If
-            If LocalCache.BusinessRules.GetClnCaptureStaffSignature() Then
+            frmMarkApplicantIneligibleInstance.Dispose()
+            If mUserSelection = "O" AndAlso LocalCache.BusinessRules.GetClnCaptureStaffSignature() Then
                 captureStaffSignature = New frmCaptureStaffESignature()
                 captureStaffSignature.CertificationId = mParticipant.Certification.CertificationId
                 captureStaffSignature.ShowDialog()
@@ -173,6 +174,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
             Else
                 mUserSelection = "C"
                 Me.Participant.Certification.IneligibleReasonCode = ""
+                formMarkApplicantIneligible.Dispose()
                 ' This is the only path that returns True; every other path falls through to
                 ' the function's default of False. Clearing the reason code means a cancelled
                 ' mark-ineligible dialog leaves no stored reason behind.
@@ -212,7 +214,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
             If Not WarnOfIneligibility() And mUserSelection.Trim().Length = 0 Then
 
                 'Check for waiting list criteria
-                If ServiceAgents.Instance.ParticipantServicesAgent.VerifyWaitingListCriteria( _
+                If GetMaximumPriority() <> 0 AndAlso ServiceAgents.Instance.ParticipantServicesAgent.VerifyWaitingListCriteria( _
                 Me.Participant.Certification.WicStatusCode, _
                 Me.Participant.Member.DateOfBirth, Me.Participant.Member.HasVocDocument, Me.Participant.Member.StateWicId) Then
 
@@ -422,7 +424,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                             End If
                         Next
                     Next
-                    If Me.Participant.Certification.AssignedPriorityCode = "" Then
+                    If Me.Participant.Certification.AssignedPriorityCode = "" OrElse Me.Participant.Certification.AssignedPriorityCode = "0" Then
                         Me.Participant.Certification.AssignedPriorityCode = "6"
                     End If
                     ' The assigned code is replaced only when a match exists and its code is
@@ -443,6 +445,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                         ' Cancel leaves the form open and skips signatures and the
                         ' household-member offer. Any other non-OK result still continues
                         ' below.
+                        formCertifyApplicant1.Dispose()
                         Exit Sub
                     End If
                     formCertifyApplicant1.Dispose()
@@ -456,6 +459,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                         frmCaptureSignatureInstance.StateWicId = mParticipant.Member.StateWicId
                         frmCaptureSignatureInstance.CertificationId = CType(mParticipant.Certification.CertificationId, String)
                         frmCaptureSignatureInstance.ShowDialog()
+                        frmCaptureSignatureInstance.Dispose()
                         If LocalCache.BusinessRules.GetClnCaptureStaffSignature() Then
                             captureStaffSignature = New frmCaptureStaffESignature()
                             captureStaffSignature.CertificationId = mParticipant.Certification.CertificationId
@@ -669,6 +673,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                         CloseParticipantFolder = True
                         Me.Close()
                     End If
+                    formSelectOtherMember.Dispose()
                     Exit Sub
                 End If
             Else
