@@ -108,7 +108,10 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         'Used for screen 8 case 2
         Dim AgeCategoryObject As AgeCategory
         AgeCategoryObject = ParticipantUtils.GetAgeCategory(Participant.Member.WicStatusCode, Participant.Member.DateOfBirth)
-        Dim RecentWicStatusCode As String = AgeCategoryObject.AgeCategoryId
+        Dim RecentWicStatusCode As String = String.Empty
+        If Not AgeCategoryObject Is Nothing Then
+            RecentWicStatusCode = AgeCategoryObject.AgeCategoryId
+        End If
         AgeCategoryObject = Nothing
 
         Dim AnemiaCutoffObject As New AnemiaCutoff
@@ -670,6 +673,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         Try
             Dim frm As New frmAbout
             frm.ShowDialog()
+            frm.Dispose()
             frm = Nothing
         Catch ex As Exception
             HandleException(ex, MessageBoxCaption)
