@@ -115,6 +115,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
             If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.State Then
                 Dim StateOfficeReportListForm As New frmStateOfficeReportList
                 StateOfficeReportListForm.ShowDialog()
+                StateOfficeReportListForm.Dispose()
             Else
                 Dim GenerateReportsForm As New frmGenerateReports
                 GenerateReportsForm.ShowDialog()
