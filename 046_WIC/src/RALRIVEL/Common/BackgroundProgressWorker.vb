@@ -73,13 +73,15 @@ Public Class BackgroundProgressWorker
 #Region " Public Methods "
 
     Public Overrides Sub RunWorker()
+        mException = Nothing
         Try
             If mForm IsNot Nothing Then
-                MyBase.RunWorkerAsync()
+                Dim frm As BackgroundProgressDialog = mForm
+                AddHandler frm.Shown, Sub() RunWorkerAsync()
                 ' ShowDialog blocks until OnDoWork closes the dialog or the user cancels, so the
-                ' async run must be started first. On cancel this returns at once, without waiting
+                ' async run is started once the dialog is shown. On cancel this returns at once, without waiting
                 ' for the work to stop.
-                If mForm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then MyBase.CancelAsync() : Exit Sub
+                If frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then MyBase.CancelAsync() : Exit Sub
             Else
                 MyBase.RunWorker()
             End If
@@ -93,10 +95,12 @@ Public Class BackgroundProgressWorker
     End Sub
 
     Public Overrides Sub RunWorker(ByVal argument As Object)
+        mException = Nothing
         Try
             If mForm IsNot Nothing Then
-                MyBase.RunWorkerAsync(argument)
-                If mForm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then MyBase.CancelAsync() : Exit Sub
+                Dim frm As BackgroundProgressDialog = mForm
+                AddHandler frm.Shown, Sub() RunWorkerAsync(argument)
+                If frm.ShowDialog() = Windows.Forms.DialogResult.Cancel Then MyBase.CancelAsync() : Exit Sub
             Else
                 MyBase.RunWorker(argument)
             End If
