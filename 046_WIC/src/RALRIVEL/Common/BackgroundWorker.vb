@@ -310,8 +310,8 @@ Namespace WIC.Common
 
 		Public Overridable Overloads Sub RunWorkerAsync()
 			Try
-				' While a cancellation is still pending, the call is ignored without error.
-				If Not CancellationPending Then
+				' While a cancelled run is still busy, the call is ignored without error.
+				If Not (IsBusy AndAlso CancellationPending) Then
 					' The base throws when the worker is already busy; that error goes to
 					' ExceptionOccured, not to the caller.
 					MyBase.RunWorkerAsync()
@@ -323,7 +323,7 @@ Namespace WIC.Common
 
 		Public Overridable Overloads Sub RunWorkerAsync(ByVal argument As Object)
 			Try
-				If Not CancellationPending Then
+				If Not (IsBusy AndAlso CancellationPending) Then
 					MyBase.RunWorkerAsync(argument)
 				End If
 			Catch ex As Exception
