@@ -80,7 +80,7 @@ Namespace WIC.Common
 				da.Dispose()
 				' By default this closes and disposes the connection held by DBHelper. Pass False
 				' when several calls must share the same connection.
-				If CloseConnectionWhenDone = True Then
+				If CloseConnectionWhenDone = True AndAlso MySQLConnection IsNot Nothing Then
 					MySQLConnection.Close()
 					MySQLConnection.Dispose()
 				End If
