@@ -10,6 +10,8 @@ Public Class ImageCompressor
     'As its title suggests, this class is designed to compress images into a thinner, less bulky
     'zip format. The class consumes images from streams and image objects.
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (hIcon As IntPtr) As Boolean
+
     Public Shared Sub ConvertImageStream(inStream As Stream,
                                          outStream As Stream,
                          Optional oOutputFormat As ImageFormat = Nothing)
@@ -295,7 +297,8 @@ Public Class ImageCompressor
 
         Try
             'Write the output of our image into a memorystream
-            Using objMemoryStream As New MemoryStream
+            ' The stream stays open for the lifetime of outImage, which keeps reading from it.
+            Dim objMemoryStream As New MemoryStream
                 RelativePath = DecompressImage(inStream, objMemoryStream, ZipCompressor)
 
                 'Set our out image to the array of values we just uncompressed
@@ -303,8 +306,6 @@ Public Class ImageCompressor
                 ' The memory stream was rewound just before this, so the image is decoded from the
                 ' start of the inflated bytes.
                 outImage = Image.FromStream(objMemoryStream)
-
-            End Using
 
         Catch ex As Exception
             Throw
@@ -337,11 +338,21 @@ Public Class ImageCompressor
            inImage.Height > RequestedHeight Then
             ' Uses the same size rule as the Image overload. The icon is rebuilt from the scaled
             ' bitmap's icon handle and cloned.
-            Return CType(Icon.FromHandle(CType(ImageCompressor.ScaleImage(inImage.ToBitmap(),
-                                                                          RequestedWidth,
-                                                                          RequestedHeight),
-                                               Bitmap).GetHicon).Clone,
-                         Icon)
+            Using bmpSource As Bitmap = inImage.ToBitmap()
+                Using bmpScaled As Bitmap = CType(ImageCompressor.ScaleImage(bmpSource,
+                                                                             RequestedWidth,
+                                                                             RequestedHeight),
+                                                  Bitmap)
+                    Dim hIcon As IntPtr = bmpScaled.GetHicon()
+                    Try
+                        Using tmpIcon As Icon = Icon.FromHandle(hIcon)
+                            Return CType(tmpIcon.Clone, Icon)
+                        End Using
+                    Finally
+                        DestroyIcon(hIcon)
+                    End Try
+                End Using
+            End Using
         Else
             ' Icons that already fit are returned as the same instance.
             Return inImage
@@ -410,10 +421,10 @@ Public Class ImageCompressor
                 dMinScale = CSng(IIf(dScaleWidth < dScaleHeight, dScaleWidth, dScaleHeight))
 
                 'Use scales to determine our actual thumb size, don't scale up
-                dThumbWidth = CSng(IIf(dMinScale < 1, Math.Floor(inImage.Width * dMinScale), inImage.Width))
+                dThumbWidth = CSng(IIf(dMinScale < 1, Math.Max(1, Math.Floor(inImage.Width * dMinScale)), inImage.Width))
                 ' Rounding down keeps the result inside the box, so 800x600 becomes 100x75. With a
                 ' ratio of 1 or more the original size is kept, so 50x40 stays 50x40.
-                dThumbHeight = CSng(IIf(dMinScale < 1, Math.Floor(inImage.Height * dMinScale), inImage.Height))
+                dThumbHeight = CSng(IIf(dMinScale < 1, Math.Max(1, Math.Floor(inImage.Height * dMinScale)), inImage.Height))
 
 
                 'Actually do the scale...will only scale if the scale < 1. i.e., don't scale up just return full image
