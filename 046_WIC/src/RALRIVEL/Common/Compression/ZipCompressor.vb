@@ -324,6 +324,7 @@ Public Class ZipCompressor
                     ' Set before DeflateFile because both the Add call and the progress events
                     ' read RelativePath.
                     Me.RelativePath = inFile.Key
+                    Me.TotalBytesRead = 0
 
                     DeflateFile(inFile.Value, objZipFile)
 
