@@ -36,12 +36,12 @@ Public Class ZipDirectoryInfo
     '''   Clones the current instance.
     ''' </summary>
     ''' <returns>
-    '''   A reference to the current instance.
+    '''   A copy of the current instance.
     ''' </returns>
     Public Overloads Function Clone() As Object
 
-        ' Return a reference to this
-        Return Me
+        ' Return a copy of this
+        Return Me.MemberwiseClone()
 
     End Function
 
@@ -120,7 +120,7 @@ Public Class ZipDirectoryInfo
                 name = name.Replace("\", "/")
             End If
 
-            If name.Length > 1 AndAlso name.Substring(1, 1) = "/" Then
+            If name.Length > 1 AndAlso name.Substring(0, 2) = "./" Then
                 name = name.Substring(2)
             End If
 
