@@ -31,9 +31,9 @@ Public Class ZipFileInfo
                 ' Zip entry names use "/" as the separator, so Windows separators are converted.
                 name = name.Replace("\", "/")
             End If
-            ' Drops the first two characters when the second one is "/". For example,
+            ' Drops a leading "./" prefix. For example,
             ' "./docs/a.txt" becomes "docs/a.txt". Only one such prefix is removed.
-            If name.Length > 1 AndAlso name.Substring(1, 1) = "/" Then
+            If name.Length > 1 AndAlso name.Substring(0, 2) = "./" Then
                 name = name.Substring(2)
             End If
 
@@ -89,12 +89,12 @@ Public Class ZipFileInfo
     '''   Clones the current instance.
     ''' </summary>
     ''' <returns>
-    '''   A reference to the current instance.
+    '''   A copy of the current instance.
     ''' </returns>
     Public Overloads Function Clone() As Object
 
-        ' Return a reference to this
-        Return Me
+        ' Return a copy of this
+        Return Me.MemberwiseClone()
 
     End Function
 
