@@ -465,8 +465,8 @@ Namespace WIC.Common
             Dim dcColumnRemove As List(Of DataColumn)
 
             Try
-                ' If both tables are nothing, return nothing
-                If dsTemp Is Nothing AndAlso dsTyped Is Nothing Then
+                ' If either set is nothing, return nothing
+                If dsTemp Is Nothing OrElse dsTyped Is Nothing Then
                     Return Nothing
                 End If
 
@@ -688,7 +688,7 @@ Namespace WIC.Common
                     FieldMapping = FieldMappings.Item(i)
                     If Not FieldMapping.PropertyName Is Nothing AndAlso _
                         Not FieldMapping.ColumnName Is Nothing AndAlso _
-                        Not ExcludeColumns.Contains(FieldMapping.ColumnName) Then
+                        Not Split(ExcludeColumns, ",").Any(Function(s As String) s.Trim() = FieldMapping.ColumnName) Then
                         If sReturn Is Nothing Then
                             sReturn = "[" & FieldMapping.PropertyName & _
                                 "] = [" & FieldMappings.TableName & "].[" & _
@@ -733,7 +733,7 @@ Namespace WIC.Common
                 Case "INTEGER", "INT32", "SYSTEM.INTEGER", "SYSTEM.INT32"
                     Return "INT"
                 Case "LONG", "INT64", "SYSTEM.LONG", "SYSTEM.INT64"
-                    Return "INT"
+                    Return "BIGINT"
                 Case "SINGLE", "SYSTEM.SINGLE"
                     Return "REAL"
                 Case "DOUBLE", "SYSTEM.DOUBLE"
