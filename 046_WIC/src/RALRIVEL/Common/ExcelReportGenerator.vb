@@ -295,7 +295,7 @@ Namespace WIC.Common
 
                     If mVisible Then
                         System.Runtime.InteropServices.Marshal.ReleaseComObject(mApplication)
-
+                        mApplication = Nothing
                     End If
                 End If
 
@@ -622,6 +622,9 @@ Namespace WIC.Common
 
             Next
 
+            If inTable.Rows.Count > 0 Then
+                objRecordset.MoveFirst()
+            End If
 
             Return objRecordset
 
@@ -678,8 +681,8 @@ Namespace WIC.Common
         Protected Sub Save()
 
             ' With no destination, the workbook is saved in place, which is the template copy or a
-            ' new workbook.
-            If DestinationPath Is Nothing Then
+            ' new workbook. A workbook already open at the destination is saved in place as well.
+            If DestinationPath Is Nothing OrElse String.Equals(Workbook.FullName, IO.Path.GetFullPath(DestinationPath), StringComparison.OrdinalIgnoreCase) Then
                 Workbook.Save()
             Else
                 ' The existing file is deleted first, so SaveAs does not stop at an overwrite
@@ -784,7 +787,7 @@ Namespace WIC.Common
 
                     .Name = Font.Name
                     .Size = Font.Size
-                    .FontStyle = Font.Style
+                    .FontStyle = If(Font.Bold, If(Font.Italic, "Bold Italic", "Bold"), If(Font.Italic, "Italic", "Regular"))
                     .Bold = Font.Bold
                     .Italic = Font.Italic
                     .Underline = Font.Underline
