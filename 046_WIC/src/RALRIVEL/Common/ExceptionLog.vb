@@ -158,7 +158,7 @@ Public Class ExceptionLog
         mDataText = ""
         mUserName = ""
         mFormatedException = ""
-        mAdditionalText = "05/12/2013"
+        mAdditionalText = ""
         mCREATEUSERID = ""
         mCreateDate = Date.MinValue
         mMODIFYUSERID = ""
@@ -224,9 +224,9 @@ Public Class ExceptionLog
                 x = x.InnerException
                 For Each sKey In x.Data.Keys
                     If Not x.Data.Item(sKey) Is Nothing Then
-                        sb.AppendFormat("{0}={1}|" & vbCrLf, "Ex1:" & sKey, x.Data.Item(sKey).ToString)
+                        sb.AppendFormat("{0}={1}|" & vbCrLf, "Ex2:" & sKey, x.Data.Item(sKey).ToString)
                     Else
-                        sb.AppendFormat("{0}={1}|" & vbCrLf, "Ex1:" & sKey, "Nothing")
+                        sb.AppendFormat("{0}={1}|" & vbCrLf, "Ex2:" & sKey, "Nothing")
                     End If
                 Next
             End If
