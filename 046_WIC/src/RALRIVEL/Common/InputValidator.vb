@@ -37,7 +37,9 @@ Public Class InputValidator
 				lTempText = String.Empty
 				If lText.Length > 0 Then
 					If e.KeyChar = vbBack Then
-						If lSelectionStart > 0 Then
+						If lSelectionLength > 0 Then
+							lTempText = lText.Substring(0, lSelectionStart)
+						ElseIf lSelectionStart > 0 Then
 							lTempText = lText.Substring(0, lSelectionStart - 1)
 						End If
 					Else
@@ -83,8 +85,9 @@ Public Class InputValidator
 	' Single data type.
 	'-----------------------------------------------------------------------------------------------
 	Public Shared Sub ValidateSingle_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs, Optional ByVal pMinValue As Single = System.Single.MinValue, Optional ByVal pMaxValue As Single = System.Single.MaxValue)
-		' Single bounds widen to Double without loss, so the Double check applies as is.
-		ValidateDouble_KeyPress(sender, e, pMinValue, pMaxValue)
+		' Single bounds are passed as the Double of their shortest round-trip text, so a bound
+		' typed exactly as written is accepted by the Double check.
+		ValidateDouble_KeyPress(sender, e, CDbl(pMinValue.ToString("R")), CDbl(pMaxValue.ToString("R")))
 	End Sub
 
 	'-----------------------------------------------------------------------------------------------
@@ -110,7 +113,9 @@ Public Class InputValidator
 				lTempText = String.Empty
 				If lText.Length > 0 Then
 					If e.KeyChar = vbBack Then
-						If lSelectionStart > 0 Then
+						If lSelectionLength > 0 Then
+							lTempText = lText.Substring(0, lSelectionStart)
+						ElseIf lSelectionStart > 0 Then
 							lTempText = lText.Substring(0, lSelectionStart - 1)
 						End If
 					Else
