@@ -28,11 +28,15 @@ Public Class ObjectTranslator
 #Region "Serializers"
 
     Public Shared Shadows Sub fromXML(ByVal xml As String, ByRef s As String)
-        fromXML(xml, CObj(s))
+        Dim o As Object = s
+        fromXML(xml, o)
+        s = CStr(o)
     End Sub
 
     Public Shared Shadows Sub fromXML(ByVal xml As String, ByRef obj As BusinessObject)
-        fromXML(xml, CObj(obj))
+        Dim o As Object = obj
+        fromXML(xml, o)
+        obj = DirectCast(o, BusinessObject)
     End Sub
 
     Public Shared Shadows Sub fromXML(ByVal xml As String, ByRef col As BusinessObjectCollection)
@@ -474,7 +478,7 @@ Public Class ObjectTranslator
                 Dim DR As DataRow = SchemaTable.NewRow
                 For Each Column As DataColumn In SchemaTable.Columns
                     If DG.Columns.Contains(Column.ColumnName) Then
-                        If Not IsDBNull(DataGridRow.Cells(Column.ColumnName).Value) Then
+                        If Not IsDBNull(DataGridRow.Cells(Column.ColumnName).Value) AndAlso DataGridRow.Cells(Column.ColumnName).Value IsNot Nothing Then
                             ' Ensure that the data type of the value is exactly what is needed for the column, converting if necessary
                             DR.Item(Column.ColumnName) = ChangeType(DataGridRow.Cells(Column.ColumnName).Value, Column.DataType)
                         Else
@@ -620,7 +624,7 @@ Public Class ObjectTranslator
             Return Values
 
         ElseIf BusinessObjectType IsNot Nothing Then
-            Return Activator.CreateInstance(BusinessObjectType)
+            Return toDataRow(Activator.CreateInstance(BusinessObjectType), BusinessObjectType, Mapping)
         Else
             Return Nothing
         End If
@@ -630,6 +634,7 @@ Public Class ObjectTranslator
         Dim Values() As Object
         Dim DT As New DataTable(BusinessObjectType.Name)
         Dim Mapping As FieldMappings = CreateMapping(BusinessObjectType)
+        If Mapping Is Nothing Then Mapping = New FieldMappings
         Dim FP As PropertyInfo
         Dim DC As DataColumn
 
@@ -652,6 +657,7 @@ Public Class ObjectTranslator
     Public Shared Function toDataTable(ByVal boCollection As BusinessObjectCollection, ByVal BusinessObjectCollectionType As Type, ByVal BusinessObjectType As Type) As DataTable
         Dim DT As New DataTable(BusinessObjectType.Name)
         Dim Mapping As FieldMappings = CreateMapping(BusinessObjectType)
+        If Mapping Is Nothing Then Mapping = New FieldMappings
         Dim FP As PropertyInfo
         Dim DC As DataColumn
 
