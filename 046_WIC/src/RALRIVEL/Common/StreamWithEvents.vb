@@ -94,9 +94,9 @@ Public Class StreamWithEvents
             ' Clears the fork buffer so bytes from the previous stream are not delivered with the
             ' new one. The byte count and the throttle timer carry over.
             mStream = value
-            If CanFork Then
-                ForkStream.Seek(0, IO.SeekOrigin.Begin)
-                ForkStream.SetLength(0)
+            If mForkStream IsNot Nothing Then
+                mForkStream.Seek(0, IO.SeekOrigin.Begin)
+                mForkStream.SetLength(0)
             End If
         End Set
     End Property
@@ -303,10 +303,11 @@ Public Class StreamWithEvents
     End Sub
 
     ''' <summary>
-    ''' Compares obj with the underlying stream, not with another wrapper. With no stream set, only
-    ''' Nothing is equal.
+    ''' Compares obj with the underlying stream, not with another wrapper. A wrapper is always equal
+    ''' to itself. With no stream set, only Nothing and the wrapper itself are equal.
     ''' </summary>
     Public Overloads Overrides Function Equals(ByVal obj As Object) As Boolean
+        If obj Is Me Then Return True
         If obj Is Nothing AndAlso mStream Is Nothing Then
             Return True
         ElseIf obj IsNot Nothing AndAlso mStream Is Nothing Then
