@@ -69,7 +69,7 @@ Namespace WIC.Common
 
 				If (aSetters IsNot Nothing) Then
 					For index2 As Integer = 0 To aSetters.Count - 1
-						If (ObjectTranslator.IsScalarType(aSetters(index2).PropertyType) = True) Then
+						If (ObjectTranslator.IsScalarType(aSetters(index2).PropertyType) = True) AndAlso (aSetters(index2).GetSetMethod() IsNot Nothing) Then
 							aSetterSet.Add(aSetters(index2).Name)
 						End If
 					Next
