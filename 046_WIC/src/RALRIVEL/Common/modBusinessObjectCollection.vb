@@ -26,7 +26,7 @@ Namespace WIC.Common
 			' The same reference cannot be compared with itself, so each item is checked against
 			' its own original values instead.
 			If (oldCollection Is newCollection) Then
-				Return HasChanged(oldCollection, IncludeAuditProperties)
+				Return (oldCollection IsNot Nothing) AndAlso HasChanged(oldCollection, IncludeAuditProperties)
 			ElseIf (oldCollection Is Nothing) AndAlso (newCollection IsNot Nothing) Then
 				Return True
 			ElseIf (oldCollection IsNot Nothing) AndAlso (newCollection Is Nothing) Then
