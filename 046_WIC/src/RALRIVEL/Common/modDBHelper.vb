@@ -74,7 +74,7 @@ Public Module modDBHelper
                         Case GetType(Char).Name.ToUpper()
                             ' Xor 1 flips the lowest bit, so the original always differs from the
                             ' current value: 6 becomes 7 and 7 becomes 6.
-                            BO.FieldValues(i).OriginalValue = BO.GetValue(fm.PropertyName) Xor 1
+                            BO.FieldValues(i).OriginalValue = ChrW(AscW(CChar(BO.GetValue(fm.PropertyName))) Xor 1)
 
                         Case "DATE", GetType(DateTime).Name.ToUpper()
                             BO.FieldValues(i).OriginalValue = _
