@@ -229,8 +229,8 @@ Public Module modDataTable
             For Each existingColumn As DataColumn In dtData.Columns
                 clonedColumn = modDataColumn.Clone(existingColumn)
 
-                If existingColumn.DataType.IsAssignableFrom(GetType(DateTime)) _
-                OrElse existingColumn.DataType.IsAssignableFrom(GetType(Date)) Then
+                If existingColumn.DataType Is GetType(DateTime) _
+                OrElse existingColumn.DataType Is GetType(Date) Then
                     ' Local and Unspecified columns are both switched to UTC.
                     If existingColumn.DateTimeMode <> DataSetDateTime.Utc Then
                         clonedColumn.DateTimeMode = DataSetDateTime.Utc
@@ -282,8 +282,8 @@ Public Module modDataTable
             For Each existingColumn As DataColumn In dtData.Columns
                 clonedColumn = modDataColumn.Clone(existingColumn)
 
-                If existingColumn.DataType.IsAssignableFrom(GetType(DateTime)) _
-                    OrElse existingColumn.DataType.IsAssignableFrom(GetType(Date)) Then
+                If existingColumn.DataType Is GetType(DateTime) _
+                    OrElse existingColumn.DataType Is GetType(Date) Then
                     clonedColumn.DateTimeMode = DataSetDateTime.Unspecified
                     ' The GUID becomes the name of a companion string column, which is unique
                     ' within the table.
