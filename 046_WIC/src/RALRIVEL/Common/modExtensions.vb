@@ -2,8 +2,8 @@ Namespace WIC.Common
 Public Module modExtensions
     ''' <summary>returns mm/dd/yyyy</summary>
     <System.Runtime.CompilerServices.Extension()> Public Function ToStringCVS(ByVal dt As DateTime) As String
-        ' A "/" in a custom format is replaced by the current culture's date separator.
-        Return dt.ToString("MM/dd/yyyy")
+        ' A "/" in a custom format is replaced by the culture's date separator; the invariant culture keeps "/".
+        Return dt.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture)
     End Function
     <System.Runtime.CompilerServices.Extension()> Public Function FloorCent(ByVal d As Decimal) As Decimal
         ' Rounds toward negative infinity at two decimals: 1.239 gives 1.23 and -1.231 gives
