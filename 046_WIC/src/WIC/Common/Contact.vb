@@ -285,16 +285,16 @@ Namespace WIC.Common
                 output = mSalutation & " "
             End If
 
-            If mFirstName.Length > 0 Then
+            If Len(mFirstName) > 0 Then
                 output = output & mFirstName & " "
             End If
 
 
-            If mMiddleInitial.Length > 0 Then
+            If Len(mMiddleInitial) > 0 Then
                 output = output & mMiddleInitial & " "
             End If
 
-            If mLastName.Length > 0 Then
+            If Len(mLastName) > 0 Then
                 output = output & mLastName & " "
             End If
 
