@@ -170,7 +170,11 @@ Namespace WIC.Common
                 Return mContactObj
             End Get
             Set(ByVal Value As Contact)
-                mContactObj = CType(Value.Copy(), Contact)
+                If Value Is Nothing Then
+                    mContactObj = Nothing
+                Else
+                    mContactObj = CType(Value.Copy(), Contact)
+                End If
             End Set
         End Property
 
