@@ -31,6 +31,9 @@ Namespace WIC.Common.Cryptography
                     Return Nothing
                 End If
             Finally
+                If Engine IsNot Nothing Then
+                    DirectCast(Engine, IDisposable).Dispose()
+                End If
                 Engine = Nothing
             End Try
 
