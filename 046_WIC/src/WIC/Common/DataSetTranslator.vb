@@ -30,6 +30,13 @@ Namespace WIC.Common
             ElseIf TypeOf obj Is System.Exception Then
                 toXML(CType(obj, System.Exception), xml)
             Else
+                Dim serializer As New System.Xml.Serialization.XmlSerializer(obj.GetType())
+                Dim namespaces As New System.Xml.Serialization.XmlSerializerNamespaces()
+                namespaces.Add(String.Empty, String.Empty)
+                Using writer As New StringWriter()
+                    serializer.Serialize(writer, obj, namespaces)
+                    xml = writer.ToString()
+                End Using
                 xml = xml.Replace("<" + obj.GetType().Name + ">", "<" + obj.GetType().Name + " xml:space='preserve' >")
             End If
         End Sub
