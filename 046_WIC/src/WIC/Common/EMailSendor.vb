@@ -49,7 +49,7 @@ Namespace WIC.Common
                 mSuccess = False
 
                 ' create message
-                Dim myMsg As System.Net.Mail.MailMessage = New System.Net.Mail.MailMessage
+                Using myMsg As System.Net.Mail.MailMessage = New System.Net.Mail.MailMessage
                 ' Each address parameter becomes a single MailAddress, so it must hold one
                 ' address. A list, or Nothing, fails here or at the Trim below, and nothing is
                 ' sent.
@@ -75,9 +75,11 @@ Namespace WIC.Common
                 End If
 
                 ' send message
-                Dim mySmtpObject As System.Net.Mail.SmtpClient = New System.Net.Mail.SmtpClient(mExchangeServerName)
+                Using mySmtpObject As System.Net.Mail.SmtpClient = New System.Net.Mail.SmtpClient(mExchangeServerName)
                 mySmtpObject.Send(myMsg)
+                End Using
                 mSuccess = True
+                End Using
 
             Catch ex As Exception
             End Try
