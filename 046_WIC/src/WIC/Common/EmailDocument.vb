@@ -274,7 +274,11 @@ Namespace WIC.Common
         ''' </summary>
         Public Sub ReadXml(ByVal reader As System.Xml.XmlReader) Implements System.Xml.Serialization.IXmlSerializable.ReadXml
             Dim oXmlDocument As New XmlDocument()
-            oXmlDocument.Load(reader)
+            reader.MoveToContent()
+            Using oSubtreeReader As XmlReader = reader.ReadSubtree()
+                oXmlDocument.Load(oSubtreeReader)
+            End Using
+            reader.Read()
             Me.From = GetFirstAddress(oXmlDocument.GetElementsByTagName(Elements.From))
             AppendMailAddresses(Me.To, oXmlDocument.GetElementsByTagName(Elements.To))
             AppendMailAddresses(Me.CC, oXmlDocument.GetElementsByTagName(Elements.CC))
