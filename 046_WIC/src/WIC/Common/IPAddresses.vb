@@ -7,7 +7,7 @@ Namespace WIC.Common
 
         Public Shared Function IsIPAddress(ByVal sHostString As String) As Boolean
             Dim match As Match
-            match = Regex.Match(sHostString, "\b(?:(?:25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\.){3}(?:25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\b")
+            match = Regex.Match(sHostString, "^(?:(?:25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\.){3}(?:25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)$")
             If Not match Is Nothing Then
                 If match.Success Then
                     Return True
