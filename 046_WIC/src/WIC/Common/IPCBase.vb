@@ -337,6 +337,7 @@ Namespace WIC.Common
                 Catch ex As Exception
                 End Try
                 mProcess = Nothing
+                Return True
             End If
         End Function
 
