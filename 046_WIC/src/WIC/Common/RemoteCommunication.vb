@@ -15,12 +15,12 @@ Namespace WIC.Common
 
                 Dim lasyncResult As IAsyncResult = lTcpClientConnection.BeginConnect(lIPAddress, pPort, Nothing, Nothing)
 
-                If lasyncResult.AsyncWaitHandle.WaitOne(pTimeoutInMilliseconds, True) Then
+                If lasyncResult.AsyncWaitHandle.WaitOne(pTimeoutInMilliseconds, True) AndAlso lTcpClientConnection.Connected Then
                     Return True
                 End If
 
             Catch ex As Exception
-                lTcpClientConnection = Nothing
+                ' Ignore
             Finally
                 lIPAddress = Nothing
                 If lTcpClientConnection IsNot Nothing Then
@@ -90,7 +90,9 @@ Namespace WIC.Common
                 HandleEmailException(ex)
             Finally
                 lSMTPServerIP = Nothing
+                If lmailMessage IsNot Nothing Then lmailMessage.Dispose()
                 lmailMessage = Nothing
+                If lSMTPClient IsNot Nothing Then lSMTPClient.Dispose()
                 lSMTPClient = Nothing
             End Try
 
