@@ -32,11 +32,30 @@ Namespace WIC.Common
 					End If
 				End If
 
-				result = result.Substring(data.Length).Trim
+				result = result.Substring(ConsumedLength(result, data)).Trim
 				lines.Add(data)
 			Loop
 
 			Return lines
+
+		End Function
+
+		Private Shared Function ConsumedLength(ByVal source As String, ByVal line As String) As Integer
+
+			Dim pos As Integer = 0
+
+			' A space in the line may stand for a run of whitespace in the source.
+			For Each c As Char In line
+				If c = " "c Then
+					Do While pos < source.Length AndAlso Char.IsWhiteSpace(source.Chars(pos))
+						pos += 1
+					Loop
+				Else
+					pos += 1
+				End If
+			Next
+
+			Return pos
 
 		End Function
 
