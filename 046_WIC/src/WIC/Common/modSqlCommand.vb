@@ -511,11 +511,11 @@ Public Module modSqlCommand
                     ElseIf TypeOf (Value) Is Date Then
                         ' Milliseconds are kept to three digits so the value matches what was
                         ' sent.
-                        DeclareSQL &= " DATETIME = '" & CType(Value, DateTime).ToString("MM/dd/yyyy HH:mm:ss.fff") & "'"
+                        DeclareSQL &= " DATETIME = '" & CType(Value, DateTime).ToString("MM/dd/yyyy HH:mm:ss.fff", System.Globalization.CultureInfo.InvariantCulture) & "'"
                     ElseIf TypeOf (Value) Is Decimal Then
-                        DeclareSQL &= " NUMERIC(38, 17) = '" & Value & "'"
+                        DeclareSQL &= " NUMERIC(38, 17) = '" & Convert.ToString(Value, System.Globalization.CultureInfo.InvariantCulture) & "'"
                     ElseIf TypeOf (Value) Is Double Then
-                        DeclareSQL &= " NUMERIC(38, 17) = '" & Value & "'"
+                        DeclareSQL &= " NUMERIC(38, 17) = '" & Convert.ToString(Value, System.Globalization.CultureInfo.InvariantCulture) & "'"
                     ElseIf TypeOf (Value) Is Integer Then
                         ' Integer types are declared NUMERIC(38) and quoted; SQL Server converts
                         ' the quoted text when it is assigned.
@@ -525,7 +525,7 @@ Public Module modSqlCommand
                     ElseIf TypeOf (Value) Is Short Then
                         DeclareSQL &= " NUMERIC(38) = '" & Value & "'"
                     ElseIf TypeOf (Value) Is Single Then
-                        DeclareSQL &= " NUMERIC(38, 17) = '" & Value & "'"
+                        DeclareSQL &= " NUMERIC(38, 17) = '" & Convert.ToString(Value, System.Globalization.CultureInfo.InvariantCulture) & "'"
                     ElseIf TypeOf (Value) Is String Then
                         ' Doubling quotes keeps the literal intact: O'Neil becomes 'O''Neil'.
                         DeclareSQL &= " VARCHAR(MAX) = '" & Replace(CStr(Value), "'", "''") & "'"
@@ -563,6 +563,8 @@ Public Module modSqlCommand
                     ElseIf TypeOf (Value) Is Guid Then
                         Dim guidValue As Guid = CType(Value, Guid)
                         DeclareSQL &= " UNIQUEIDENTIFIER = NULL"
+                    Else
+                        DeclareSQL &= " " & cmd.Parameters(i).SqlDbType.ToString.ToUpper & " = NULL"
                     End If
                 End If
 
