@@ -84,7 +84,7 @@ Public Class MIMETO_OverallMetric
     End Property
     Public Property CreatedDate As Date
         Get
-            Return mCreatedDate
+            Return mCreatedDate.GetValueOrDefault()
         End Get
         Set(value As Date)
             mCreatedDate = value
