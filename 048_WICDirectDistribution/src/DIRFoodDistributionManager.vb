@@ -104,8 +104,8 @@ Public Class DIRFoodDistributionManager
                         If String.IsNullOrEmpty(agencyId) AndAlso _
                         String.IsNullOrEmpty(serviceSiteId) Then
                             ' Rows with the same category and item are merged, so quantities of 3
-                            ' and 2 become one row of 5. Field(Of Decimal) throws on a null
-                            ' RedeemedQty, unlike the detail branch. sumRows has no declared type,
+                            ' and 2 become one row of 5. A null RedeemedQty counts as 0, as in
+                            ' the detail branch. sumRows has no declared type,
                             ' so its members are resolved at run time and a renamed Select field
                             ' fails only when the loop runs.
                             sumRows = (From row In dtRet _
@@ -115,7 +115,7 @@ Public Class DIRFoodDistributionManager
                                         Order By BaseFoodCategoryDescription, ItemDescription _
                                         Select BaseFoodCategoryDescription, _
                                                ItemDescription, _
-                                               RedeemedQty = g.Sum(Function(r) r.Field(Of Decimal)("RedeemedQty")))
+                                               RedeemedQty = g.Sum(Function(r) r.Field(Of Decimal?)("RedeemedQty").GetValueOrDefault()))
                             For Each row In sumRows
                                 Dim dr As dsDIRFoodDistributed.DIRFoodDistributedRow = DataSet.DIRFoodDistributed.NewDIRFoodDistributedRow
                                 dr.BaseFoodCategoryDescription = row.BaseFoodCategoryDescription
@@ -136,7 +136,7 @@ Public Class DIRFoodDistributionManager
                                         Select AgencyID1, _
                                                BaseFoodCategoryDescription, _
                                                ItemDescription, _
-                                               RedeemedQty = g.Sum(Function(r) r.Field(Of Decimal)("RedeemedQty")), _
+                                               RedeemedQty = g.Sum(Function(r) r.Field(Of Decimal?)("RedeemedQty").GetValueOrDefault()), _
                                                AgencyName = g.Max(Function(r) r.Field(Of String)("AgencyName")))
                             For Each row In sumRows
                                 Dim dr As dsDIRFoodDistributed.DIRFoodDistributedRow = DataSet.DIRFoodDistributed.NewDIRFoodDistributedRow
@@ -161,7 +161,7 @@ Public Class DIRFoodDistributionManager
                                                ServiceSiteId1, _
                                                BaseFoodCategoryDescription, _
                                                ItemDescription, _
-                                               RedeemedQty = g.Sum(Function(r) r.Field(Of Decimal)("RedeemedQty")), _
+                                               RedeemedQty = g.Sum(Function(r) r.Field(Of Decimal?)("RedeemedQty").GetValueOrDefault()), _
                                                AgencyName = g.Max(Function(r) r.Field(Of String)("AgencyName")), _
                                                ServiceSiteName = g.Max(Function(r) r.Field(Of String)("ServiceSiteName")))
                             For Each row In sumRows
