@@ -238,8 +238,8 @@ Public Class FoodInstrumentBalance
     End Function
 
     ''' <summary>
-    ''' Returns False once the total would reach or pass the issued quantity. With issued 4 and
-    ''' redeemed 3, "1" gives 4 &gt;= 4, so False. The pair must exist and the text must convert
+    ''' Returns False once the total would pass the issued quantity. With issued 4 and
+    ''' redeemed 3, "1" gives 4, not &gt; 4, so True. The pair must exist and the text must convert
     ''' with CDbl.
     ''' </summary>
     Public Function ValidQuantity(ByVal foodInstrumentID As Integer, ByVal distributionItemID As Integer, ByVal additionalRedeemedQty As String) As Boolean
@@ -249,7 +249,7 @@ Public Class FoodInstrumentBalance
             ds.FoodInstrumentItems.FindByFoodInstrumentIDDistributionItemID(foodInstrumentID, distributionItemID)
 
 
-        If (FoodInstrumentItemsRow.RedeemedQty + CDbl(additionalRedeemedQty)) >= FoodInstrumentItemsRow.IssuedQty Then
+        If (FoodInstrumentItemsRow.RedeemedQty + CDbl(additionalRedeemedQty)) > FoodInstrumentItemsRow.IssuedQty Then
             Return False
         End If
         Return True
