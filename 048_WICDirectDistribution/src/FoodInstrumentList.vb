@@ -31,8 +31,8 @@ Public Class FoodInstrumentList
     Public Function FoodInstruments(Optional ByVal Filter As String = "", Optional ByVal Sort As String = "") As DataView
         Dim views As DataView
 
-        ' Shares the table's DefaultView. A filter or sort set here is also in effect when
-        ' GetMaxPlus1InDataset reads the view.
+        ' Shares the table's DefaultView. A filter or sort set here stays in effect for other
+        ' users of the view.
         views = ds.FoodInstruments.DefaultView
 
         ' filter if specified
@@ -186,10 +186,10 @@ Public Class FoodInstrumentList
         Dim j As Integer
 
         Dim mViews As DataView
-        mViews = ds.FoodInstruments.DefaultView
+        mViews = New DataView(ds.FoodInstruments)
 
         If mViews.Count > 0 Then
-            ' This sort stays on the shared DefaultView after the call.
+            ' This sort applies only to this private view, not the shared DefaultView.
             mViews.Sort = "FoodInstrumentID desc"
             GetMaxPlus1InDataset = CInt(mViews(0)("FoodInstrumentID")) + 1
         Else
