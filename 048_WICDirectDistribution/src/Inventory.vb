@@ -477,7 +477,7 @@ Partial Public Class Inventory
         Try
             ' The row stays a receive with IsEmpty N.
             Call UpdateInventoryRow(KeyIndex, Me.mLocationID, BatchId, Me.AsReceive, TransDate, UPC, Me.GetUPCDescription(UPC), Me.GetUPCUnitOfMeasure(UPC), Quantity, Price, "N")
-            Return (Quantity * Price)
+            Return Price
         Catch ex As Exception
             Return 0
         End Try
@@ -488,7 +488,7 @@ Partial Public Class Inventory
             ' BatchID 0 is only a placeholder. Save gives every receive row a new batch one above
             ' the highest BatchID in the database.
             Call InsertInventoryRow(Me.mLocationID, 0, Me.AsReceive, TransDate, UPC, Me.GetUPCDescription(UPC), Me.GetUPCUnitOfMeasure(UPC), Quantity, Price, "N")
-            Return (Quantity * Price)
+            Return Price
         Catch ex As Exception
             Return 0
         End Try
