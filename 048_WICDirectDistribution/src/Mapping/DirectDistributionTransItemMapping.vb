@@ -33,9 +33,9 @@ Namespace Mapping
                 'Inventory Quantity
                 .Add(New FieldMapping("InventoryQty", "INVENTORYQTY", False, GetType(Int32).Name, DataType.Int32, 0, FieldMapping.FieldTypeEnum.NormalField))
                 'Shelf Price
-                .Add(New FieldMapping("ShelfPrice", "SHELFPRICE", False, GetType(Decimal).Name, DataType.Int32, 0, FieldMapping.FieldTypeEnum.NormalField))
+                .Add(New FieldMapping("ShelfPrice", "SHELFPRICE", False, GetType(Decimal).Name, DataType.Decimal, 0, FieldMapping.FieldTypeEnum.NormalField))
                 'Total WIC Equivalent Units RDMD
-                .Add(New FieldMapping("TotalWICEquivalentUnitsRDMD", "TOTALWICEQUIVALENTUNITSRDMD", False, GetType(Decimal).Name, DataType.Int32, 0, FieldMapping.FieldTypeEnum.NormalField))
+                .Add(New FieldMapping("TotalWICEquivalentUnitsRDMD", "TOTALWICEQUIVALENTUNITSRDMD", False, GetType(Decimal).Name, DataType.Decimal, 0, FieldMapping.FieldTypeEnum.NormalField))
                 'Created By User Id
                 .Add(New FieldMapping("CreateUserId", "CREATEUSERID", False, GetType(String).Name, DataType.String, 20, FieldMapping.FieldTypeEnum.CreateUserID))
                 'Created Date
