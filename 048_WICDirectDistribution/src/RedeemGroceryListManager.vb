@@ -159,12 +159,14 @@ Public Class RedeemGroceryListManager
             Next
 
             'Update Food Instrument 
-            FoodInstrument.FoodinstrumentId = DirectDistributionTransItem.FoodInstrumentID
-            DBHelper.Load(FoodInstrument)
-            FoodInstrument.PaidAmount = FoodInstrument.PaidAmount + Convert.ToDouble(TotalPrice)
-            FoodInstrument.IssuedCode = "P" 'Paid
-            FoodInstrument.PaidDate = System.DateTime.Today 'Paid
-            DBHelper.Save(FoodInstrument)
+            If LineItemSeq > 0 Then
+                FoodInstrument.FoodinstrumentId = DirectDistributionTransItem.FoodInstrumentID
+                DBHelper.Load(FoodInstrument)
+                FoodInstrument.PaidAmount = FoodInstrument.PaidAmount + Convert.ToDouble(TotalPrice)
+                FoodInstrument.IssuedCode = "P" 'Paid
+                FoodInstrument.PaidDate = System.DateTime.Today 'Paid
+                DBHelper.Save(FoodInstrument)
+            End If
 
             DBHelper.CommitTrans()
 
