@@ -256,9 +256,10 @@ Public Class RedeemedFoodItems
             dv = ActiveUPCs("upc='" & Convert.ToInt64(UPC) & "'", "")
             Dim distributionItemID As Integer = 0
             If dv.Count() > 0 Then
-                Dim redeemedItemId As Integer = Convert.ToInt32(dv(0)("RedeemedItemID"))
+                Dim redeemedRows() As DataRow = ds.RedeemedItems.Select("upc='" & Convert.ToInt64(UPC) & "'")
                 distributionItemID = Convert.ToInt32(dv(0)("DistributionItemID"))
-                Dim FoodItem As dsRedeemedFoodItems.RedeemedItemsRow = ds.RedeemedItems.FindByRedeemedItemID(redeemedItemId)
+                Dim FoodItem As dsRedeemedFoodItems.RedeemedItemsRow = Nothing
+                If redeemedRows.Length > 0 Then FoodItem = CType(redeemedRows(0), dsRedeemedFoodItems.RedeemedItemsRow)
                 If Not FoodItem Is Nothing Then
                     FoodItem.RedeemedQty += additionalRedeemedQty
                     ds.RedeemedItems.AcceptChanges()
@@ -356,7 +357,7 @@ Public Class RedeemedFoodItems
         Dim ActiveUpc As dsRedeemedFoodItems.ActiveUPCsRow
         ActiveUpc = ds.ActiveUPCs.FindByUPC(Convert.ToInt64(upcCd))
         GetActiveUpcQuickBookListID = String.Empty
-        If Not ActiveUpc Is Nothing AndAlso Not ActiveUpc.QuickBooksListID Is DBNull.Value Then
+        If Not ActiveUpc Is Nothing AndAlso Not DBNull.Value.Equals(ActiveUpc("QuickBooksListID")) Then
             GetActiveUpcQuickBookListID = ActiveUpc.QuickBooksListID
         End If
     End Function
@@ -383,9 +384,10 @@ Public Class RedeemedFoodItems
         Dim dv As DataView
 
         dv = ds.RedeemedItems.DefaultView
-        If dv.Count > 0 Then
+        Dim maxId As Object = ds.RedeemedItems.Compute("Max(RedeemedItemID)", "")
+        If maxId IsNot DBNull.Value Then
             dv.Sort = "RedeemedItemID desc"
-            Return CInt(dv(0)("RedeemedItemID")) + 1
+            Return CInt(maxId) + 1
         Else
             Return 1
         End If
@@ -481,6 +483,7 @@ Public Class RedeemedFoodItems
 
             Dim fi As FoodInstrument
             Dim oldfiId As Integer
+            Dim savedRows As New ArrayList
             For Each RedeemedItem As dsRedeemedFoodItems.RedeemedItemsRow In ds.RedeemedItems
                 If RedeemedItem.Flag = "I" Then
                     Dim fiir As New FoodInstrumentItemRedeemed
@@ -503,9 +506,9 @@ Public Class RedeemedFoodItems
                     DBHelper.Save(fiir)
                     fiir = Nothing
                     reqs += 1
-                    ' The flag is cleared before CommitTrans. If the transaction later rolls
-                    ' back, the row keeps the blank flag and a repeated save skips it.
-                    RedeemedItem.Flag = " "
+                    ' The flag is cleared after CommitTrans. If the transaction rolls back,
+                    ' the row keeps flag "I" and a repeated save writes it.
+                    savedRows.Add(RedeemedItem)
 
                     'Update Foodinstrument (Paid date)
                     fi = New FoodInstrument
@@ -526,6 +529,9 @@ Public Class RedeemedFoodItems
                 End If
             Next
             DBHelper.CommitTrans()
+            For Each savedRow As dsRedeemedFoodItems.RedeemedItemsRow In savedRows
+                savedRow.Flag = " "
+            Next
 
         Catch ex As Exception
             ' Only the open transaction is rolled back; after the first commit, that is the
