@@ -157,6 +157,7 @@ Public Class SystemConfiguration
             mConfigurationRow.LocationID = LocationID
             mConfigurationRow.AppID = AppID
             mConfigurationRow.AppName = AppName
+            mConfigurationRow.ComputerName = ComputerName
             mConfigurationRow.QuickBooksDataName = QuickBooksDataName
             mConfigurationRow.QuickBooksVersion = QuickBooksVersion
             mConfigurationRow.ScaleConnected = ScaleConnected
@@ -213,7 +214,7 @@ Public Class SystemConfiguration
 
                 strSQL = strSQL & " VALUES (" & LocationID & ", '" & SqlSafe(AppID) & "', '" & SqlSafe(AppName) & "', '" & SqlSafe(ComputerName) & "', '" & SqlSafe(QuickBooksDataName) & "', '" & SqlSafe(QuickBooksVersion) & "', "
                 strSQL = strSQL & "'" & SqlSafe(ScaleConnected) & "', '" & SqlSafe(ScaleCommPort) & "', '" & SqlSafe(ScaleSettings) & "', "
-                strSQL = strSQL & "'" & SqlSafe(strUserId) & "', getdate(), '" & SqlSafe(strUserId) & "', getdate(), '""')"
+                strSQL = strSQL & "'" & SqlSafe(strUserId) & "', getdate(), '" & SqlSafe(strUserId) & "', getdate(), ' ')"
 
                 'Execute the command
                 DBHelper.ExecuteScalar(strSQL)
