@@ -15,12 +15,12 @@ Public Class BankExceptionOlds
 	Public Sub Repost(ByVal aBankException As BankExceptionOld)
 		Try
 			' Single quotes in the stamp number are doubled so they stay inside the SQL string
-			' literal. The paid date is sent in the current culture's short date form with no time
+			' literal. The paid date is sent in a culture-independent yyyyMMdd form with no time
 			' of day.
 			Dim sSQL As String = _
 				"Update BankExceptions Set ReApplyInd = 'Y', " & _
-					"paiddate = '" & aBankException.PaidDate.ToShortDateString & "', " & _
-					"paidamt = " & aBankException.PaidAmt & ", " & _
+					"paiddate = '" & aBankException.PaidDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "', " & _
+					"paidamt = " & aBankException.PaidAmt.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
 					"stampnumber = '" & Replace(aBankException.StampNumber, "'", "''") & "' " & _
 				"where LogId = " & aBankException.LogId
 
