@@ -203,13 +203,13 @@ Public Class DBRebateAcctTran
 			dt = oDS.Tables(0)
 
 			For Each drv In dt.DefaultView
-				oAcctTrans.InvoiceID = Convert.ToInt32(drv("INVOICEID"))
+				oAcctTrans.InvoiceID = If(IsDBNull(drv("INVOICEID")), 0, Convert.ToInt32(drv("INVOICEID")))
 				oAcctTrans.AcctTranID = Convert.ToInt32(drv(TableRebateAccountTransactionAcctTranId))
 				oAcctTrans.SupplierID = Convert.ToInt32(drv("SUPPLIERID"))
 				oAcctTrans.TranTypeCd = IsItNull(drv(TableRebateAccountTransactionTranTypeCD))
 				oAcctTrans.TranDt = IsItNull(drv(TableRebateAccountTransactionTrandt))
 				oAcctTrans.TranAmt = Convert.ToDouble(drv(TableRebateAccountTransactionTranAmt))
-				oAcctTrans.PrintedInvoiceID = Convert.ToInt32(drv(TableRebateAccountTransactionPrintedInvoiceId))
+				oAcctTrans.PrintedInvoiceID = If(IsDBNull(drv(TableRebateAccountTransactionPrintedInvoiceId)), 0, Convert.ToInt32(drv(TableRebateAccountTransactionPrintedInvoiceId)))
 				oAcctTrans.Remarks = IsItNull(drv(TableRebateAccountTransactionRemarks))
 				oAcctTrans.TranReference = IsItNull(drv(TableRebateAccountTransactionTranReference))
 				oAcctTrans.TranTypeCdDesc = IsItNull(drv(TableRebateAccountTransactionTranTypeCdDesc))
@@ -332,13 +332,13 @@ Public Class DBRebateAcctTran
 			dt = oDS.Tables(0)
 
 			For Each drv In dt.DefaultView
-				oAcctTrans.InvoiceID = Convert.ToInt32(drv("INVOICEID"))
+				oAcctTrans.InvoiceID = If(IsDBNull(drv("INVOICEID")), 0, Convert.ToInt32(drv("INVOICEID")))
 				oAcctTrans.AcctTranID = Convert.ToInt32(drv(TableRebateAccountTransactionAcctTranId))
 				oAcctTrans.SupplierID = Convert.ToInt32(drv("SUPPLIERID"))
 				oAcctTrans.TranTypeCd = IsItNull(drv(TableRebateAccountTransactionTranTypeCD))
 				oAcctTrans.TranDt = IsItNull(drv(TableRebateAccountTransactionTrandt))
 				oAcctTrans.TranAmt = Convert.ToDouble(drv(TableRebateAccountTransactionTranAmt))
-				oAcctTrans.PrintedInvoiceID = Convert.ToInt32(drv(TableRebateAccountTransactionPrintedInvoiceId))
+				oAcctTrans.PrintedInvoiceID = If(IsDBNull(drv(TableRebateAccountTransactionPrintedInvoiceId)), 0, Convert.ToInt32(drv(TableRebateAccountTransactionPrintedInvoiceId)))
 				oAcctTrans.Remarks = IsItNull(drv(TableRebateAccountTransactionRemarks))
 				oAcctTrans.TranReference = IsItNull(drv(TableRebateAccountTransactionTranReference))
 
@@ -414,8 +414,8 @@ Public Class DBRebateAcctTran
 					Me.TranTypeCd = IsItNull(oDS.Tables(0).Rows(0)(TableRebateAccountTransactionTranTypeCD))
 					Me.TranDt = IsItNull(oDS.Tables(0).Rows(0)(TableRebateAccountTransactionTrandt))
 					Me.TranAmt = Convert.ToDouble(oDS.Tables(0).Rows(0)(TableRebateAccountTransactionTranAmt))
-					Me.InvoiceID = Convert.ToInt32(oDS.Tables(0).Rows(0)("INVOICEID"))
-					Me.PrintedInvoiceID = Convert.ToInt32(oDS.Tables(0).Rows(0)(TableRebateAccountTransactionPrintedInvoiceId))
+					Me.InvoiceID = If(IsDBNull(oDS.Tables(0).Rows(0)("INVOICEID")), 0, Convert.ToInt32(oDS.Tables(0).Rows(0)("INVOICEID")))
+					Me.PrintedInvoiceID = If(IsDBNull(oDS.Tables(0).Rows(0)(TableRebateAccountTransactionPrintedInvoiceId)), 0, Convert.ToInt32(oDS.Tables(0).Rows(0)(TableRebateAccountTransactionPrintedInvoiceId)))
 					Me.Remarks = IsItNull(oDS.Tables(0).Rows(0)(TableRebateAccountTransactionRemarks))
 					Me.TranReference = IsItNull(oDS.Tables(0).Rows(0)(TableRebateAccountTransactionTranReference))
 
