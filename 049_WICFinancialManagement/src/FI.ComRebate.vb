@@ -256,7 +256,7 @@ Public Class DBRebateInvoiceItem
             Throw ex
         Finally
             ' Closing is skipped inside a transaction so the caller's transaction keeps its
-            ' connection; every method here except CheckInvoiceForAgreement follows the same rule.
+            ' connection; every method here follows the same rule.
             If DBHelper.inTransaction = False Then
                 If DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                     ' Close the connection
@@ -596,7 +596,14 @@ Public Class DBRebateInvoiceItem
 
         Catch ex As Exception
             Throw ex
-
+        Finally
+            If DBHelper.inTransaction = False Then
+                ' Only close the db connection if not 
+                '   in the middle of a transaction
+                If DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                    DBHelper.DatabaseConnection.Close()
+                End If
+            End If
         End Try
 
     End Function
