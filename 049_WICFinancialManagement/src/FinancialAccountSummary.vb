@@ -180,7 +180,7 @@ Public Class FinancialAccountSummary
             ' Year, period and value type use message 10122 rather than 10032. Each puts the
             ' field's label in place of {Control Label}.
             If Me.AccountingYearCode <= 0 Then
-                BrokenRules.Add(LevelTypeEnum.Error, mResourceManager.GetString(10122D).Replace("{Control Label}", "Accounting Year"), "", "AccountingYear")
+                BrokenRules.Add(LevelTypeEnum.Error, mResourceManager.GetString(10122D).Replace("{Control Label}", "Accounting Year"), "", "AccountingYearCode")
             End If
             If Me.AccountingPeriod <= 0 Then
                 BrokenRules.Add(LevelTypeEnum.Error, mResourceManager.GetString(10122D).Replace("{Control Label}", "Accounting Period"), "", "AccountingPeriod")
