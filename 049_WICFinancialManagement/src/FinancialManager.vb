@@ -1777,9 +1777,12 @@ Public Class FinancialManager
             DBHelper.Search(Mapping.RebateManufacturerProductMapping.GetMappings, rebateManufacturerProducts, filters)
             If rebateInvoiceItems.Count > 0 Then
                 For Each rebateInvoiceItem As RebateInvoiceItem In rebateInvoiceItems
+                    filters.Clear()
+                    filters.Add(New Filter("SupplierId", OperatorType.Equal, rebateInvoice.SupplierId))
+                    filters.Add(New Filter("ProductId", OperatorType.Equal, rebateInvoiceItem.ProductId))
                     rebateManufacturerProduct = rebateManufacturerProducts.Search(filters) 'Only the product for the selected supplier
                     If rebateManufacturerProduct.Count > 0 Then
-                        rebateInvoiceItem.ProductName = rebateManufacturerProduct.Item(rebateInvoiceItem.ProductId - 1).ProductDescription
+                        rebateInvoiceItem.ProductName = rebateManufacturerProduct.Item(0).ProductDescription
                     End If
                 Next
             End If
