@@ -64,9 +64,9 @@ Public Class FoodItemsOnVouchersRedeemedSummary
     End Function
 
     ''' <summary>
-    ''' Goes one month forward, builds the 1st of that month as month/day/year text, then steps back
-    ''' a day. A day in November gives November 30. DateValue reads that text using the current
-    ''' culture.
+    ''' Goes one month forward, builds the 1st of that month as a date, then steps back
+    ''' a day. A day in November gives November 30. The date is built from its parts, so the
+    ''' current culture does not affect it.
     ''' </summary>
     Public Function GetLastDayofMonth(ByVal EndMonthStartingDate As Date) As Date
         Dim StartMonth As Integer
@@ -75,7 +75,7 @@ Public Class FoodItemsOnVouchersRedeemedSummary
         StartMonth = DatePart(DateInterval.Month, DateAdd(DateInterval.Month, 1, EndMonthStartingDate))
         StartYear = DatePart(DateInterval.Year, DateAdd(DateInterval.Month, 1, EndMonthStartingDate))
 
-        Return (DateAdd(DateInterval.Day, -1, DateValue(StartMonth.ToString + "/1/" + StartYear.ToString)))
+        Return (DateAdd(DateInterval.Day, -1, New Date(StartYear, StartMonth, 1)))
 
     End Function
 #End Region
