@@ -487,9 +487,9 @@ Public Class FundMgmtSummary : Inherits FinancialReportsBase
     Private Function GetDataset() As DataSet
         Try
 
-            ' The temp table name is used here without gsQualifier, unlike in CreateTempTable and
+            ' The temp table name is qualified with gsQualifier, as in CreateTempTable and
             ' InsertRecords.
-            Dim ds As DataSet = DBHelper.ExecuteDataSet("SELECT * FROM " & mTempTableName)
+            Dim ds As DataSet = DBHelper.ExecuteDataSet("SELECT * FROM " & gsQualifier & "." & mTempTableName)
             Dim myDataSet As New DataSet
             Dim myDataColumn As DataColumn
             Dim myDataTable As New DataTable()
@@ -666,9 +666,11 @@ Public Class FundMgmtSummary : Inherits FinancialReportsBase
     ''' Drop the temp table
     ''' </summary>
     Private Sub DropTempTable()
-        ' The name is trimmed the same way it is read from SystemManager. mTempTableName must be
-        ' set before this runs.
-        DropTable(mTempTableName.Trim())
+        ' The name is trimmed the same way it is read from SystemManager. Nothing is dropped when
+        ' mTempTableName is empty or not set.
+        If Len(mTempTableName) > 0 Then
+            DropTable(mTempTableName.Trim())
+        End If
     End Sub
 
 End Class
