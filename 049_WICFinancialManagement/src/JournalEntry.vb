@@ -236,7 +236,7 @@ Public Class JournalEntry
             End If
 
             If Me.JournalEntrySequence <= 0 Then
-                Me.BrokenRules.Add(LevelTypeEnum.Err, resourceMessageText.GetString(10032D).Replace("{Control Label}", "Journal Entry Sequence"), "", "JournalSequence")
+                Me.BrokenRules.Add(LevelTypeEnum.Err, resourceMessageText.GetString(10032D).Replace("{Control Label}", "Journal Entry Sequence"), "", "JournalEntrySequence")
             End If
 
             If Me.FundId <= 0 Then
