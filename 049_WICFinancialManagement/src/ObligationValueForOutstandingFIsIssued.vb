@@ -158,7 +158,9 @@ Public Class ObligationValueForOutstandingFIsIssued
     Private Sub DropTempTable()
 
         ' Strip a trailing vbCrLf from the table name  we have seen it.
-        Me.DropTable(TempTableName.Trim)
+        If Len(TempTableName) > 0 Then
+            Me.DropTable(TempTableName.Trim)
+        End If
 
     End Sub
 
@@ -249,9 +251,9 @@ Public Class ObligationValueForOutstandingFIsIssued
                     sbSQL.Append("AND       FIS.AgencyID       = '" & Replace(AgencyId, "'", "''") & "'" & vbCrLf)
                     sbSQL.Append("AND       FIS.ServiceSiteID  = '" & Replace(ServiceSiteId, "'", "''") & "' " & vbCrLf)
                     sbSQL.Append("GROUP BY  FIS.ParticipationDate, FIS.AgencyId,A.Name, FIS.ServiceSiteID, S.ServiceSiteName, FI.ProgramCode" & vbCrLf)
-                    ' Sorts by ParticipationDate (column 3) and then SortCd (column 1).
+                    ' Sorts by ParticipationDate (column 4) and then SortCd (column 1).
                     ' ProcessData's break logic depends on this order.
-                    sbSQL.Append("ORDER BY  3,1" & vbCrLf)
+                    sbSQL.Append("ORDER BY  4,1" & vbCrLf)
 
                 Case StateOfficeReportEnum.Agency
                     ' A 'ZZZ' site suffix marks the agency total. Where site ids sort below 'ZZZ',
@@ -629,6 +631,7 @@ Public Class ObligationValueForOutstandingFIsIssued
             '            Then 30 days prior is populated with 1/1/1900
             '            and issuance Data is populated with 1/1/1970
 
+            mCountUnmatchRedemption = 0
             ' Insert total record.
             If currentAgencyId = "ZZZ" And currentServiceSiteId = "ZZZ" Then
                 'Access Bank Exceptions Table to get appropriate Values of REAPPLYIND and PAIDIND 
@@ -641,7 +644,7 @@ Public Class ObligationValueForOutstandingFIsIssued
                 strSelectStatement = strSelectStatement & "where" & vbCrLf
                 ' BETWEEN includes both ends, so payments on the last day of the participation
                 ' month are counted.
-                strSelectStatement = strSelectStatement & "CAST(PaidDate AS DATE) BETWEEN '" & mMonthStartDate & "' AND '" & mMonthEndDate & "' " & vbCrLf
+                strSelectStatement = strSelectStatement & "CAST(PaidDate AS DATE) BETWEEN '" & mMonthStartDate.ToString(StandardDateFormat, System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & mMonthEndDate.ToString(StandardDateFormat, System.Globalization.CultureInfo.InvariantCulture) & "' " & vbCrLf
                 strSelectStatement = strSelectStatement & "and PAIDAMT is not null" & vbCrLf
                 strSelectStatement = strSelectStatement & "and PAIDAMT > 0" & vbCrLf
                 strSelectStatement = strSelectStatement & "and PAIDIND = 'Y'" & vbCrLf
@@ -671,15 +674,15 @@ Public Class ObligationValueForOutstandingFIsIssued
             insertStatement = insertStatement & ", " & mCumCountFIVoided
             insertStatement = insertStatement & ", " & mCumCountFIStolen
             insertStatement = insertStatement & ", " & mCumCountFILost
-            ' This value is set only in the state-row branch above. Its starting value is 0
-            ' because it is a field.
+            ' This value is set only in the state-row branch above. It is reset to 0 for
+            ' every row.
             insertStatement = insertStatement & ", " & mCountUnmatchRedemption
             insertStatement = insertStatement & ", " & mCumCountFIReturn
             insertStatement = insertStatement & ", " & mCumCountFIExpired
             insertStatement = insertStatement & ", " & mCumCountPending
             insertStatement = insertStatement & ", " & mCumCountFIOutstanding
             ' The amount is held as a Double and is written into a Numeric(12,2) column.
-            insertStatement = insertStatement & ", " & mCumSumAmtOutstanding
+            insertStatement = insertStatement & ", " & mCumSumAmtOutstanding.ToString(System.Globalization.CultureInfo.InvariantCulture)
             insertStatement = insertStatement & " )"
 
             ' The INSERT is sent through ExecuteDataSet. No rows are expected back.
@@ -754,7 +757,7 @@ Public Class ObligationValueForOutstandingFIsIssued
         Try
 
             'Fill a "temp" dataset from the temp database table
-            TempTableData = DBHelper.ExecuteDataSet("SELECT * FROM " & TempTableName)
+            TempTableData = DBHelper.ExecuteDataSet("SELECT * FROM " & gsQualifier & "." & TempTableName)
 
             ConsolidatedData = New DataSet
 
@@ -909,11 +912,11 @@ Public Class ObligationValueForOutstandingFIsIssued
                 mFiscalyear = mFiscalyear + 1
             End If
         End If
-        ' The strings are built in month/day/year form and are parsed with the current culture's
-        ' date order. September 1 is used as the end point because only its month falls in the
+        ' The dates are built from year, month and day values. September 1 is used as the end
+        ' point because only its month falls in the
         ' range.
-        mMonthStartDate = System.Convert.ToDateTime(10.ToString & "/01/" & (mFiscalyear - 1).ToString)
-        mMonthEndDate = System.Convert.ToDateTime(9.ToString & "/01/" & mFiscalyear.ToString)
+        mMonthStartDate = New DateTime(mFiscalyear - 1, 10, 1)
+        mMonthEndDate = New DateTime(mFiscalyear, 9, 1)
 
         ' The range runs from October of the prior year to September of the fiscal year.
         mFiscalStartCCYYMM = Common.Utilities.GetYearMonth(mMonthStartDate)
