@@ -243,7 +243,7 @@ Public Class DBRebateInvoice : Inherits FinancialReportsBase
     End Function
 
     ''' <summary>
-    ''' Returns False when the supplier has no invoice other than lInvoiceID.
+    ''' Returns False when the supplier has no invoice with an INVOICEID below lInvoiceID.
     ''' </summary>
     Public Function GetPreviousInvoiceBalance(ByVal lSupplierID As Long, ByVal lInvoiceID As Long) As Boolean
         Dim bOK As Boolean = True
@@ -263,11 +263,11 @@ Public Class DBRebateInvoice : Inherits FinancialReportsBase
             sSQL += " (SELECT MAX(INVOICEID)"
             sSQL += " FROM " & gsQualifier & ".REBATEINVOICE"
             sSQL += " WHERE "
-            ' The previous invoice is the highest INVOICEID for the supplier other than
+            ' The previous invoice is the highest INVOICEID for the supplier below
             ' lInvoiceID, not the latest by date or period. If the supplier has invoices 101, 105
-            ' and 110, lInvoiceID 110 picks 105, but lInvoiceID 105 picks 110, because a later
-            ' invoice still counts.
-            sSQL += "INVOICEID <> " & lInvoiceID
+            ' and 110, lInvoiceID 110 picks 105 and lInvoiceID 105 picks 101, because a later
+            ' invoice does not count.
+            sSQL += "INVOICEID < " & lInvoiceID
             sSQL += " AND SUPPLIERID = " & lSupplierID & ")"
 
             dsInvoice = DBHelper.ExecuteDataSet(sSQL)
@@ -620,7 +620,7 @@ Public Class DBRebateInvoice : Inherits FinancialReportsBase
                 ' InvoiceID 0 leaves the table untouched.
                 If InvoiceID = 0 Then
                     bUpdateRC = True
-                    Exit Function
+                    Return bUpdateRC
                 Else
                     sSQL = "UPDATE " & gsQualifier & ".REBATEINVOICE SET "
                     sSQL += "NBRBREASTFED = " & NbrBreastfed
@@ -632,6 +632,7 @@ Public Class DBRebateInvoice : Inherits FinancialReportsBase
                     sSQL += "INVOICEID = " & InvoiceID
                     DBHelper.ExecuteNonQuery(sSQL)
                 End If
+                Return bUpdateRC
 
 
             Catch ex As Exception
