@@ -283,11 +283,11 @@ Public Class RebateAgreement
             If (Me.AgreementTitle = String.Empty) Then
                 BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResourceManager.GetString(10032D).Replace("{Control Label}", "Agreement Title"), "", "AgreementTitle")
             End If
-            If (Me.EffectiveDate.ToString = String.Empty) Then
+            If (Me.EffectiveDate = Date.MinValue) Then
                 BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResourceManager.GetString(10032D).Replace("{Control Label}", "Effective Date"), "", "EffectiveDate")
             End If
-            If (Me.ExpirationDate.ToString = String.Empty) Then
-                BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResourceManager.GetString(10032D).Replace("{Control Label}", "ExpirationDate "), "", "Expiration Date")
+            If (Me.ExpirationDate = Date.MinValue) Then
+                BrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResourceManager.GetString(10032D).Replace("{Control Label}", "Expiration Date"), "", "ExpirationDate")
             End If
 
         Catch ex As Exception
