@@ -148,26 +148,26 @@ Public Class RebateAgreementItemRx
         Dim ResourceManager As New ResourceManager
         Try
             'Verify that "SupplierId" is not null.
-            If Me.SupplierId.Equals(String.Empty) Then
+            If Me.SupplierId = 0 Then
                 ' Message 10032 is a template. Its {Control Label} token is replaced with the
                 ' field label, and the last argument names the property the rule is tied to.
                 Me.BrokenRules.Add(LevelTypeEnum.Error, ResourceManager.GetString(10032).Replace("{Control Label}", "Supplier Id"), "", "SupplierId")
             End If
 
 
-            If Me.AgreementId.Equals(String.Empty) Then
+            If Me.AgreementId = 0 Then
+                Me.BrokenRules.Add(LevelTypeEnum.Error, ResourceManager.GetString(10032).Replace("{Control Label}", "Agreement Id"), "", "AgreementId")
+            End If
+
+            If Me.ScheduleId = 0 Then
                 Me.BrokenRules.Add(LevelTypeEnum.Error, ResourceManager.GetString(10032).Replace("{Control Label}", "Schedule Id"), "", "ScheduleId")
             End If
 
-            If Me.ScheduleId.Equals(String.Empty) Then
-                Me.BrokenRules.Add(LevelTypeEnum.Error, ResourceManager.GetString(10032).Replace("{Control Label}", "Schedule Id"), "", "ScheduleId")
-            End If
-
-            If Me.ProductId.Equals(String.Empty) Then
+            If Me.ProductId = 0 Then
                 Me.BrokenRules.Add(LevelTypeEnum.Error, ResourceManager.GetString(10032).Replace("{Control Label}", "Product Id"), "", "ProductId")
             End If
 
-            If Me.DistributionItemId.Equals(String.Empty) Then
+            If Me.DistributionItemId = 0 Then
                 Me.BrokenRules.Add(LevelTypeEnum.Error, ResourceManager.GetString(10032).Replace("{Control Label}", "DistributionItem Id"), "", "DistributionItemId")
             End If
 
