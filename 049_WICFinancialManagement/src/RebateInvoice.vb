@@ -257,7 +257,7 @@ Public Class RebateInvoice
                 ' field label, and the last argument names the property the rule is tied to.
                 Me.BrokenRules.Add(LevelTypeEnum.Error, ResourceManager.GetString(10032).Replace("{Control Label}", "Supplier Id"), "", "SupplierId")
             End If
-            If InvoiceDate.ToString = String.Empty Then
+            If InvoiceDate.Equals(DateTime.MinValue) Then
                 Me.BrokenRules.Add(LevelTypeEnum.Error, ResourceManager.GetString(10032).Replace("{Control Label}", "InvoiceDate "), "", "InvoiceDate")
             End If
             If RedeemedYear.Equals(0D) Then
