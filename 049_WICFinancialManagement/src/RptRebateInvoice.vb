@@ -823,7 +823,7 @@ Public Class RptRebateInvoice
             sSQL = sSQL & gsQualifier & ".REBATEINVOICEITEM A"
 
             sSQL = sSQL & " WHERE "
-            sSQL = sSQL & "A.Invoice_ID = " & mlOriginalInvoiceID
+            sSQL = sSQL & "A.INVOICEID = " & mlOriginalInvoiceID
             sSQL = sSQL & " AND " & sTempTable & ".Product_ID = A.PRODUCTID"
             sSQL = sSQL & " AND " & sTempTable & ".Issue_Yr = A.ISSUEYR"
             sSQL = sSQL & " AND " & sTempTable & ".Issue_Mo = A.ISSUEMO"
@@ -835,7 +835,7 @@ Public Class RptRebateInvoice
             sSQL = sSQL & " FROM "
             sSQL = sSQL & gsQualifier & ".REBATEINVOICEITEM A"
             sSQL = sSQL & " WHERE "
-            sSQL = sSQL & "A.Invoice_ID = " & mlOriginalInvoiceID
+            sSQL = sSQL & "A.INVOICEID = " & mlOriginalInvoiceID
             sSQL = sSQL & " AND " & sTempTable & ".Product_ID = A.PRODUCTID"
             sSQL = sSQL & " AND " & sTempTable & ".Issue_Yr = A.ISSUEYR"
             sSQL = sSQL & " AND " & sTempTable & ".Issue_Mo = A.ISSUEMO"
@@ -853,7 +853,7 @@ Public Class RptRebateInvoice
             sSQL = sSQL & gsQualifier & ".REBATEINVOICEITEM A"
 
             sSQL = sSQL & " WHERE "
-            sSQL = sSQL & "A.Invoice_ID = " & mlOriginalInvoiceID
+            sSQL = sSQL & "A.INVOICEID = " & mlOriginalInvoiceID
             sSQL = sSQL & " AND " & sTempTable & ".Product_ID = A.PRODUCTID"
             sSQL = sSQL & " AND " & sTempTable & ".Issue_Yr = A.ISSUEYR"
             sSQL = sSQL & " AND " & sTempTable & ".Issue_Mo = A.ISSUEMO"
@@ -865,7 +865,7 @@ Public Class RptRebateInvoice
             sSQL = sSQL & " FROM "
             sSQL = sSQL & gsQualifier & ".REBATEINVOICEITEM A"
             sSQL = sSQL & " WHERE "
-            sSQL = sSQL & "A.Invoice_ID = " & mlOriginalInvoiceID
+            sSQL = sSQL & "A.INVOICEID = " & mlOriginalInvoiceID
             sSQL = sSQL & " AND " & sTempTable & ".Product_ID = A.PRODUCTID"
             sSQL = sSQL & " AND " & sTempTable & ".Issue_Yr = A.ISSUEYR"
             sSQL = sSQL & " AND " & sTempTable & ".Issue_Mo = A.ISSUEMO"
