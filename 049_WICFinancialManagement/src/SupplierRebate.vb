@@ -110,7 +110,9 @@ Public Class SupplierRebate
       systemManager = Nothing
 
       ' Runs on success and on failure, so the temp table is dropped after every call.
-      DropTable(mTempTableName)
+      If Len(mTempTableName) > 0 Then
+        DropTable(mTempTableName)
+      End If
 
     End Try
 
@@ -348,7 +350,7 @@ Public Class SupplierRebate
       SqlI += (", " & mCalculatedUnitsPurchased)
       SqlI += (", " & mRebatePerUnitAmount)
       SqlI += (", " & mRebateDollars)
-      SqlI += (", " & DistributionItemId)
+      SqlI += (", " & WIC.Common.Utilities.SQLFormat(DistributionItemId))
       SqlI += ")"
 
       DBHelper.ExecuteNonQuery(SqlI)
@@ -405,7 +407,7 @@ Public Class SupplierRebate
       Dim reportSet As DataSet
       Dim fourstarReportDataSet As DataSet = Nothing
 
-      fourstarReportDataSet = DBHelper.ExecuteDataSet("SELECT * FROM " & mTempTableName)
+      fourstarReportDataSet = DBHelper.ExecuteDataSet("SELECT * FROM " & gsQualifier & "." & mTempTableName)
 
       reportSet = New DataSet()
       reportTable = New DataTable()
