@@ -126,9 +126,9 @@ Public Class SupplierRebateInvoiceData
             sSQL = sSQL & gsQualifier & ".RebateMfctrProduct M, "
             ' SRS finds, per product, the latest schedule adjustment effective on or before
             ' the month end. Joining RS on that date keeps only the schedule in force for the
-            ' month. The maximum is taken per ProductID alone, across all suppliers and
+            ' month. The maximum is taken per supplier and ProductID, across that supplier's
             ' agreements.
-            sSQL = sSQL & "(SELECT MAX(RS.AdjEffectiveDT) As MAXDATE, RAI.ProductID "
+            sSQL = sSQL & "(SELECT MAX(RS.AdjEffectiveDT) As MAXDATE, RAI.SupplierID, RAI.ProductID "
             sSQL = sSQL & "FROM "
             sSQL = sSQL & gsQualifier & ".RebateSchedule RS, "
             sSQL = sSQL & gsQualifier & ".RebateAgreementItem RAI "
@@ -136,7 +136,7 @@ Public Class SupplierRebateInvoiceData
             sSQL = sSQL & "RS.AgreementID = RAI.AgreementID AND "
             sSQL = sSQL & "RS.ScheduleID = RAI.ScheduleID AND "
             sSQL = sSQL & "RS.AdjEffectiveDT <= '" & mEndDate & "' "
-            sSQL = sSQL & "GROUP BY RAI.ProductID) SRS "
+            sSQL = sSQL & "GROUP BY RAI.SupplierID, RAI.ProductID) SRS "
             sSQL = sSQL & "WHERE "
             ' A SupplierID of 0 leaves the supplier unfiltered. BuildSQL repeats the same
             ' rule.
@@ -156,6 +156,7 @@ Public Class SupplierRebateInvoiceData
             sSQL = sSQL & "RARX.SupplierID = RS.SupplierID AND "
             sSQL = sSQL & "RARX.ScheduleID = RS.ScheduleID AND "
             sSQL = sSQL & "RS.AdjEffectiveDT = SRS.MAXDATE AND "
+            sSQL = sSQL & "RAI.SupplierID = SRS.SupplierID AND "
             sSQL = sSQL & "RAI.ProductID = SRS.ProductID  "
 
             CreateTable(sSQL)
@@ -518,6 +519,9 @@ Public Class SupplierRebateInvoiceData
                 End If
             End If
         Catch ex As Exception
+            If DBHelper.inTransaction Then
+                DBHelper.RollbackTrans()
+            End If
             Throw ex
         Finally
             ' The connection is closed only when no transaction is left open.
