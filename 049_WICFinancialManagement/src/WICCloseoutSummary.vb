@@ -549,8 +549,7 @@ Public Class WICCloseoutSummary : Inherits FinancialReportsBase
             SQLFI = SQLFI & "GROUP BY " & vbCrLf
             Select Case SubType
                 Case "1"
-                    SQLFI = SQLFI & "AGENCYID, " & vbCrLf
-                    SQLFI = SQLFI & "SERVICESITEID" & vbCrLf
+                    SQLFI = SQLFI & "FI.ProgramCode" & vbCrLf
                 Case "2"
                     SQLFI = SQLFI & "FIS.AGENCYID, " & vbCrLf
                     SQLFI = SQLFI & "FIS.ServiceSiteID" & vbCrLf
@@ -685,7 +684,7 @@ Public Class WICCloseoutSummary : Inherits FinancialReportsBase
         Try
             ' SELECT * returns the columns in CREATE TABLE order, which the copy loop below relies
             ' on.
-            Dim dsFinancialMgt As DataSet = dbHelper.ExecuteDataSet("SELECT * FROM " & mTempTableName)
+            Dim dsFinancialMgt As DataSet = dbHelper.ExecuteDataSet("SELECT * FROM " & gsQualifier & "." & mTempTableName)
 
             Dim ds As New DataSet
             dtFinancialMgt = New DataTable
@@ -810,7 +809,9 @@ Public Class WICCloseoutSummary : Inherits FinancialReportsBase
     End Function
 
     Private Sub DropTempTable()
-        DropTable(mTempTableName.Trim)
+        If Not String.IsNullOrEmpty(mTempTableName) Then
+            DropTable(mTempTableName.Trim)
+        End If
     End Sub
 
 End Class
