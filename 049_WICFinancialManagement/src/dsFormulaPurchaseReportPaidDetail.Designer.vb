@@ -438,7 +438,7 @@ Partial Public Class dsFormulaPurchaseReportPaidDetail
                     ByVal MemberID As String,  _
                     ByVal WicType As String) As FormulaPurchasePaidDetailRow
             Dim rowFormulaPurchasePaidDetailRow As FormulaPurchasePaidDetailRow = CType(Me.NewRow,FormulaPurchasePaidDetailRow)
-            Dim columnValuesArray() As Object = New Object() {SERIALNO, AgencyID, ClinicID, ItemID, Description, RebateCansAmt, PaidDate, FirstUseDate, PaidAmt, HouseholdID, MemberID, WicType}
+            Dim columnValuesArray() As Object = New Object() {SERIALNO, AgencyID, ClinicID, ItemID, Description, RebateCansAmt, PaidDate, FirstUseDate, PaidAmt, MemberID, HouseholdID, WicType}
             rowFormulaPurchasePaidDetailRow.ItemArray = columnValuesArray
             Me.Rows.Add(rowFormulaPurchasePaidDetailRow)
             Return rowFormulaPurchasePaidDetailRow
