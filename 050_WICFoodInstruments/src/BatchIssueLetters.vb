@@ -55,7 +55,7 @@ Public Class BatchIssueLetters
                         sb.Append(ControlChars.Quote)
                         ' A Nothing string writes an empty quoted field.
                         If Not value Is Nothing Then
-                            sb.Append(value.ToString())
+                            sb.Append(value.ToString().Replace(ControlChars.Quote, ControlChars.Quote & ControlChars.Quote))
                         End If
                         sb.Append(ControlChars.Quote)
                         sb.Append(ListSeparator)
