@@ -352,14 +352,15 @@ Public Class BenefitsIssuanceItem : Inherits BusinessObject
         End If
     End Sub
     ''' <summary>
-    ''' Rebuilds Checks from scratch and returns the quantity left unplaced. Every check uses the
-    ''' same cap, taken from the starting quantity.
+    ''' Rebuilds Checks from scratch and returns the quantity left unplaced. Each check's cap is
+    ''' QtyPerCheck, lowered to the quantity still left.
     ''' </summary>
     Private Function CheckPlaceOnChecks(ByVal NumChecks As Integer, ByVal QtyPerCheck As Integer) As Integer
         Checks.Clear()
         Dim IssueQty As Integer = CInt(ItemQuantity)
         Dim MaxQty As Integer = Math.Min(IssueQty, QtyPerCheck)
         For i As Integer = 0 To NumChecks - 1
+            MaxQty = Math.Min(IssueQty, QtyPerCheck)
             mIPSizes.GetBestFit(MaxQty, 0, 0)
             If mIPSizes.PlacedQty = 0 Then
                 Exit For
