@@ -134,7 +134,7 @@ Public Class EBTIssuance
             If lstPrintedFDTU(IssuanceIndex - 1) > dtLDTU Then
                 Return lstPrintedFDTU(IssuanceIndex - 1)
             Else
-                Return lstPrintedFDTU(IssuanceIndex)
+                Return Date.Today
             End If
         Else
             Return Date.MinValue
@@ -426,6 +426,7 @@ Public Class EBTIssuance
     Public Function GetNewIssuanceID(ByVal FISetID As Integer, ByVal MachineName As String) As Integer
         Dim cmd As String
         Dim issuanceID As Integer = 0
+        Dim startedTrans As Boolean = False
 
         Try
             Dim lastUpdatedDate As Date = Date.Now()
@@ -439,6 +440,7 @@ Public Class EBTIssuance
             ' transaction joins it.
             If DBHelper.Transaction Is Nothing Then
                 DBHelper.BeginTrans()
+                startedTrans = True
             End If
 
             'Force reinsert if row exists with this modifydttm
@@ -463,10 +465,14 @@ Public Class EBTIssuance
             ' always replaced by this value.
             cmd = "select EBTISSUANCENBR from EBTISSUANCECROSSREF where FOODINSTRUMENTSETID = " & FISetID & " AND CREATEUSERID = '" & Replace(lastUpdateUser, "'", "''") & "' AND CREATEDTTM = '" & lastUpdatedDate.ToString & "'"
             issuanceID = CInt(DBHelper.ExecuteScalar(cmd))
-            DBHelper.CommitTrans()
+            If startedTrans Then
+                DBHelper.CommitTrans()
+            End If
 
         Catch ex As Exception
-            DBHelper.RollbackTrans()
+            If startedTrans Then
+                DBHelper.RollbackTrans()
+            End If
             Throw ex
         Finally
             ' The connection is closed only when no transaction is still open. This keeps an
@@ -611,7 +617,7 @@ Public Class EBTIssuance
                     'Insert a dummy record to get the IssuanceID
                     If issuanceID = 0 Then
                         ' Creating a new number commits its own insert before the pending rows
-                        ' below are written.
+                        ' below are written, unless a caller's transaction is already open.
                         issuanceID = EBTIss.GetNewIssuanceID(FISetID, System.Environment.UserName)
                     End If
 
