@@ -96,6 +96,7 @@ Public Class FoodInfo
             mFoodItems = New FoodItems
             CurrentLocalReferenceData.GetData(WIC.LocalCache.LocalReferenceData.TableEnum.FoodItems,
                                               FoodItemMapping.GetMappings(), mFoodItems, Nothing, False)
+            mFoodItems.FillDictionaryList()
         End If
 
         Dim filteredFoodItems As New FoodItems
