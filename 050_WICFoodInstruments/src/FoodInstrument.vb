@@ -617,11 +617,11 @@ Public Class FoodInstrument
         End If
 
         ' Text that is not numeric becomes NULL, so the unquoted value cannot break the
-        ' statement. Numeric text is written as-is, for example "12.5" appends "12.5, ".
+        ' statement. Numeric text is written as a plain number, for example "1,012.5" appends "1012.5, ".
         If Me.PaidAmount = "" OrElse Not IsNumeric(Me.PaidAmount) Then
             mSql = mSql & "NULL, "
         Else
-            mSql = mSql & Me.PaidAmount & ", "
+            mSql = mSql & CDec(Me.PaidAmount) & ", "
         End If
 
         If Me.PaidDate = Nothing Then
