@@ -203,7 +203,7 @@ Public Class FoodInstrumentSetListItems
 #End Region
 
     Public Function GetLastFDTUBeforeGivenDate(ByVal givenDate As Date, Optional ByVal stateWicId As String = "") As Date
-        Dim d As Date = givenDate
+        Dim d As Date = Date.MinValue
         For idx As Integer = 0 To Me.Count - 1
             If Me.Item(idx).FirstUseDate < givenDate AndAlso Me.Item(idx).FirstUseDate > d Then
                 If stateWicId = "" Then
@@ -213,11 +213,12 @@ Public Class FoodInstrumentSetListItems
                 End If
             End If
         Next
+        If d = Date.MinValue Then d = givenDate
         Return d
     End Function
 
     Public Function GetLastLDTUBeforeGivenDate(ByVal givenDate As Date, Optional ByVal stateWicId As String = "") As Date
-        Dim d As Date = givenDate
+        Dim d As Date = Date.MinValue
         For idx As Integer = 0 To Me.Count - 1
             If Me.Item(idx).LastUseDate < givenDate AndAlso Me.Item(idx).LastUseDate > d Then
                 If stateWicId = "" Then
@@ -227,6 +228,7 @@ Public Class FoodInstrumentSetListItems
                 End If
             End If
         Next
+        If d = Date.MinValue Then d = givenDate
         Return d
     End Function
 
@@ -271,9 +273,9 @@ Public Class FoodInstrumentSetListItems
       If Me.Item(j).StateWicId = forStateWicId Then
         Dim firstBenefitIsThisMonth As Boolean = False
         Dim twoFisForFirstBenefitMonth As Boolean = False
-        ' Only the month number is compared, so a set printed in the same month of any year is
+        ' Month and year are compared, so only a set printed in the certification month itself is
         ' treated as the certification month.
-        If Month(Me.Item(j).PrintedFDTU) = Month(certEffectiveDate) Then
+        If Month(Me.Item(j).PrintedFDTU) = Month(certEffectiveDate) AndAlso Year(Me.Item(j).PrintedFDTU) = Year(certEffectiveDate) Then
           firstBenefitIsThisMonth = True
         End If
         ' The tracked last-use date and printed date come from the first matching set after a
@@ -328,7 +330,7 @@ Public Class FoodInstrumentSetListItems
       If Me.Item(j).StateWicId = forStateWicId Then
         Dim firstBenefitIsThisMonth As Boolean = False
         Dim twoFisForFirstBenefitMonth As Boolean = False
-        If Month(Me.Item(j).PrintedFDTU) = Month(certEffectiveDate) Then
+        If Month(Me.Item(j).PrintedFDTU) = Month(certEffectiveDate) AndAlso Year(Me.Item(j).PrintedFDTU) = Year(certEffectiveDate) Then
           firstBenefitIsThisMonth = True
         End If
         If currentLUD = Date.MinValue Then
