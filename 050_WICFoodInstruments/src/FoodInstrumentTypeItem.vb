@@ -131,7 +131,7 @@ Public Class FoodInstrumentTypeItem
         Dim sql As String = " Insert into FoodInstrumentTypeItem (FoodInstrumentType, DistributionItemID,  Quantity, CREATEUSERID, CREATEDTTM, MODIFYUSERID, MODIFYDTTM) "
         ' The type code is quoted with single quotes doubled. DistributionItemId and Quantity
         ' are written unquoted and never as NULL, so an unset Quantity is stored as 0.
-        sql = sql & " values ( '" & Replace(FoodInstrumentTypeCode, "'", "''") & "', " & DistributionItemId & ", " & Quantity & ", "
+        sql = sql & " values ( '" & Replace(FoodInstrumentTypeCode, "'", "''") & "', " & DistributionItemId & ", " & Quantity.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         ' An empty user id is stored as NULL.
         If CreateUserId = "" Then
             sql = sql + "NULL, "
