@@ -88,8 +88,8 @@ Partial Public Class FoodInstrumentsManager
                             vColumnDeclaration = .UPCCodeColumn.ColumnName & " VARCHAR(50)," _
                             & .ChildUPCCodeColumn.ColumnName & " VARCHAR(50)," _
                             & .MultiplierColumn.ColumnName & " NUMERIC(38, 17)," _
-                            & .UserIdColumn.ColumnName & " VARCHAR(50)" _
-                            & .StateCodeColumn.ColumnName & " VARCHAR(2),"
+                            & .UserIdColumn.ColumnName & " VARCHAR(50)," _
+                            & .StateCodeColumn.ColumnName & " VARCHAR(2)"
                         End With
                     End If
                 End If
@@ -131,6 +131,7 @@ Partial Public Class FoodInstrumentsManager
                 DBUtil.ExecuteNonQuery(cmSaveMultiplier, DBHelper.DatabaseConnection)
                 DBHelper.CommitTrans()
             Else
+                cmSaveMultiplier.Transaction = DBHelper.Transaction
                 DBUtil.ExecuteNonQuery(cmSaveMultiplier, DBHelper.DatabaseConnection)
             End If
         Catch ex As Exception
@@ -140,7 +141,7 @@ Partial Public Class FoodInstrumentsManager
             End If
             Throw ex
         Finally
-            If DBHelper.DatabaseConnection IsNot Nothing Then
+            If DBHelper.DatabaseConnection IsNot Nothing AndAlso Not DBHelper.inTransaction Then
                 If DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                     DBHelper.DatabaseConnection.Close()
                 End If
@@ -332,7 +333,7 @@ Partial Public Class FoodInstrumentsManager
             End If
             Throw ex
         Finally
-            If DBHelper.DatabaseConnection IsNot Nothing Then
+            If DBHelper.DatabaseConnection IsNot Nothing AndAlso Not DBHelper.inTransaction Then
                 If DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                     DBHelper.DatabaseConnection.Close()
                 End If
