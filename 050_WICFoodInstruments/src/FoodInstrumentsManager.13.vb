@@ -310,6 +310,9 @@ Optional ByVal pEndDate As Date = #12:00:00 AM#) As DataSet
         Dim connection = DirectCast(DBHelper.DatabaseConnection, SqlConnection)
 
         cmd.Connection = connection
+        If DBHelper.inTransaction Then
+          cmd.Transaction = DBHelper.Transaction
+        End If
         Dim ds As New dsBatchIssueHistoryDetails
         ' Fill opens a closed connection itself and restores its state afterwards.
         Using da As New SqlDataAdapter(cmd)
@@ -322,8 +325,8 @@ Optional ByVal pEndDate As Date = #12:00:00 AM#) As DataSet
     Catch ex As System.Exception
       Throw ex
     Finally
-      ' This closes the shared connection whenever it is open, with no inTransaction check.
-      If DBHelper.DatabaseConnection IsNot Nothing AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+      ' This closes the shared connection when it is open and no transaction is active.
+      If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection IsNot Nothing AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
         DBHelper.DatabaseConnection.Close()
       End If
     End Try
@@ -670,8 +673,11 @@ Optional ByVal pEndDate As Date = #12:00:00 AM#) As DataSet
       sql &= "WHERE      member.StateWicID = @StateWicID" & vbCrLf
 
 
-      ' The connection is expected to be open already. It is closed in Finally only when no
+      ' The connection is opened here if it is closed. It is closed in Finally only when no
       ' transaction is active.
+      If DBHelper.DatabaseConnection.State = ConnectionState.Closed Then
+        DBHelper.DatabaseConnection.Open()
+      End If
       Using command As New SqlClient.SqlCommand(sql, DirectCast(DBHelper.DatabaseConnection, SqlClient.SqlConnection))
         command.CommandType = CommandType.Text
         command.Parameters.Add(New SqlParameter("@StateWicID", StateWicID))
