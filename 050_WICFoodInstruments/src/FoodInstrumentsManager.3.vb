@@ -108,7 +108,7 @@ Partial Public Class FoodInstrumentsManager
                 riskFactorValues.Add(value)
             Next
 
-            strSQL = strSQL & " AND riskfactorid in (" & String.Join(",", riskFactorNames) & ")"
+            strSQL = strSQL & " AND riskfactorid in (" & If(riskFactorNames.Count = 0, "NULL", String.Join(",", riskFactorNames)) & ")"
             ' Only rows whose RiskFactorAssociationRule is 'S' are returned.
             strSQL = strSQL & "  and  RiskFactorAssociationRule = 'S'"
 
@@ -175,7 +175,7 @@ Partial Public Class FoodInstrumentsManager
             WhereClause.Add(filters, DRALENIA.BPDS.DataAccess.ComparerType.AndX)
             WhereClause.Add(New DRALENIA.BPDS.DataAccess.Filter("ProgramCode", DRALENIA.BPDS.DataAccess.OperatorType.Equal, 0), DRALENIA.BPDS.DataAccess.ComparerType.AndX)
 
-            Me.DBHelper.Search(Mapping.CashedExceptionsListItemMapping.GetMappings, colCashedExceptions)
+            Me.DBHelper.Search(Mapping.CashedExceptionsListItemMapping.GetMappings, colCashedExceptions, WhereClause)
 
             For Each objCashedExceptionsListItem In colCashedExceptions
                 ' Flag 1 marks the void case and flag 2 the stolen case. An instrument matching
@@ -202,7 +202,7 @@ Partial Public Class FoodInstrumentsManager
             WhereClause.Add(filters, DRALENIA.BPDS.DataAccess.ComparerType.AndX)
             WhereClause.Add(New DRALENIA.BPDS.DataAccess.Filter("ProgramCode", DRALENIA.BPDS.DataAccess.OperatorType.Equal, 0), DRALENIA.BPDS.DataAccess.ComparerType.AndX)
 
-            Me.DBHelper.Search(Mapping.CashedExceptionsListItemMapping.GetMappings, colCashedExceptionsVoid)
+            Me.DBHelper.Search(Mapping.CashedExceptionsListItemMapping.GetMappings, colCashedExceptionsVoid, WhereClause)
 
             For Each objCashedExceptionsListItem In colCashedExceptionsVoid
                 objCashedExceptionsListItem.VoidStolenFlag = 2
@@ -241,10 +241,10 @@ Partial Public Class FoodInstrumentsManager
         Dim objCashedExceptionsListItem As CashedExceptionsListItem
 
         Try
-            ' The dates are turned into text in the current culture's format before being placed
-            ' into the SQL text.
-            Dim StartDate As String = DateSerial(SelectedYear, SelectedMonth, 1)
-            Dim EndDate As String = DateSerial(SelectedYear, SelectedMonth + 1, 0)
+            ' The dates are turned into text in the culture-independent yyyyMMdd format before
+            ' being placed into the SQL text.
+            Dim StartDate As String = DateSerial(SelectedYear, SelectedMonth, 1).ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)
+            Dim EndDate As String = DateSerial(SelectedYear, SelectedMonth + 1, 0).ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)
 
             ' The query text itself comes from the database. The SelectedStartDate and
             ' SelectedEndDate placeholders in it are replaced with the first and last day of the
