@@ -346,9 +346,11 @@ Partial Public Class FoodInstrumentsManager
         Catch ex As Exception
             Throw ex
         Finally
-            ' Unlike the other methods here, this closes the shared connection even when
+            ' Like the other methods here, this leaves the shared connection open while
             ' DBHelper.inTransaction is set.
-            DBHelper.DatabaseConnection.Close()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
             spName = String.Empty
         End Try
     End Function
@@ -413,7 +415,9 @@ Partial Public Class FoodInstrumentsManager
         Catch ex As Exception
             Throw ex
         Finally
-            DBHelper.DatabaseConnection.Close()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
             spName = String.Empty
         End Try
     End Function
