@@ -62,9 +62,11 @@ Partial Public Class FoodInstrumentsManager
         Catch ex As Exception
             Throw ex
         Finally
-            ' Runs after the Return as well. Unlike the other methods here, it closes the
-            ' shared connection without checking DBHelper.inTransaction.
-            DBHelper.DatabaseConnection.Close()
+            ' Runs after the Return as well. Like the other methods here, it leaves the
+            ' shared connection open while DBHelper.inTransaction is set.
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
             sql = String.Empty
         End Try
 
@@ -101,7 +103,9 @@ Partial Public Class FoodInstrumentsManager
         Catch ex As Exception
             Throw ex
         Finally
-            DBHelper.DatabaseConnection.Close()
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
             sql = String.Empty
         End Try
     End Sub
@@ -329,7 +333,7 @@ Partial Public Class FoodInstrumentsManager
 
             ' The ids and quantity are concatenated into the EXEC text using their ToString
             ' form.
-            strDistItemDesc = CType(DBHelper.ExecuteScalar("EXEC dbo.uspGetFoodDistItemDesc " & DistributionItemID.ToString & ", " & FoodItemID.ToString & ", " & Quantity.ToString), String)
+            strDistItemDesc = CType(DBHelper.ExecuteScalar("EXEC dbo.uspGetFoodDistItemDesc " & DistributionItemID.ToString & ", " & FoodItemID.ToString & ", " & Quantity.ToString(System.Globalization.CultureInfo.InvariantCulture)), String)
 
         Finally
 
