@@ -135,7 +135,7 @@ Partial Public Class FoodInstrumentsManager
         Dim isTransactionStarter As Boolean = False
         Try
             Dim fp As New FoodPrescription
-            If DBHelper Is Nothing Then
+            If DBHelper.Transaction Is Nothing Then
                 DBHelper.BeginTrans()
                 isTransactionStarter = True
             End If
@@ -449,8 +449,8 @@ Partial Public Class FoodInstrumentsManager
             Dim objResult As New DataSet
             objResult = DBHelper.ExecuteDataSet(SQLQuery)
 
-            ' With no matching instrument, Rows(0) throws instead of returning an empty id.
-            If objResult.Tables(0).Rows(0)(0).ToString IsNot DBNull.Value Then
+            ' With no matching instrument, an empty id is returned.
+            If objResult.Tables(0).Rows.Count > 0 AndAlso objResult.Tables(0).Rows(0)(0).ToString IsNot DBNull.Value Then
                 staffMemberID = objResult.Tables(0).Rows(0)(0).ToString
             End If
 
