@@ -78,10 +78,10 @@ Partial Public Class FoodInstrumentsManager
                 Else
                     Dim UpcCd As Int64 = Convert.ToInt64(UPC.UpcCd)
                     ' The APL type rows are deleted before the authorized code row, and both
-                    ' statements go in one batch. The code is written without leading zeros,
-                    ' because it comes from the Int64 value.
-                    deleteQuery = "DELETE FROM EBTUPCAPLTYPE WHERE [UPCCD] = '" + Convert.ToString(UpcCd) + "' AND [STATECD] = '" + EscapeSqlText(UPC.StateCd) + "'" & vbCrLf
-                    deleteQuery += "DELETE FROM EbtAuthorizedUpc WHERE [UPCCD] = '" + Convert.ToString(UpcCd) + "' AND [STATECD] = '" + EscapeSqlText(UPC.StateCd) + "'"
+                    ' statements go in one batch. Like the price check, the codes are compared
+                    ' as bigint, so leading zeros on either side do not matter.
+                    deleteQuery = "DELETE FROM EBTUPCAPLTYPE WHERE convert(bigint,[UPCCD]) = '" + Convert.ToString(UpcCd) + "' AND [STATECD] = '" + EscapeSqlText(UPC.StateCd) + "'" & vbCrLf
+                    deleteQuery += "DELETE FROM EbtAuthorizedUpc WHERE convert(bigint,[UPCCD]) = '" + Convert.ToString(UpcCd) + "' AND [STATECD] = '" + EscapeSqlText(UPC.StateCd) + "'"
                     DBHelper.ExecuteNonQuery(deleteQuery)
                 End If
             Catch ex As Exception
