@@ -86,7 +86,7 @@ Partial Public Class FoodInstrumentsManager
                 End If
                 updateFields = updateFields & "endDate = '" & Replace(endDate, "'", "''") & "'"
             End If
-            If Len(Trim(distributionItemId)) > 0 And CDbl(distributionItemId) > 0 Then
+            If Len(Trim(distributionItemId)) > 0 AndAlso CDbl(distributionItemId) > 0 Then
                 If updateFields <> "" Then
                     updateFields = updateFields & ", " & vbNewLine
                 End If
