@@ -300,10 +300,9 @@ Partial Public Class FoodInstrumentsManager
             Dim endDate As DateTime
             startDate = DateSerial(SelectedYear, SelectedMonth, 1)
             endDate = DateSerial(SelectedYear, SelectedMonth + 1, 0)
-            ' Both bounds here are strict comparisons, unlike the inclusive bounds used for
-            ' voided instruments.
-            oFilters.Add(New Filter("PaidDate", OperatorType.GreaterThan, startDate))
-            oFilters.Add(New Filter("PaidDate", OperatorType.LessThan, endDate))
+            ' Both bounds here are inclusive, like the bounds used for voided instruments.
+            oFilters.Add(New Filter("PaidDate", OperatorType.GreaterThanOrEqual, startDate))
+            oFilters.Add(New Filter("PaidDate", OperatorType.LessThanOrEqual, endDate))
 
             DBHelper.Search(PaidWithoutIssuanceListItemMapping.GetMappings, oPaidItems, oFilters)
             Return oPaidItems
