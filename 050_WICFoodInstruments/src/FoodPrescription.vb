@@ -230,7 +230,7 @@ Public Class FoodPrescription
 
         For Each rxItem As FoodPrescriptionItem In Me.FoodPrescriptionItems
             Dim food As FoodItem = minfo.GetFoodItem(rxItem.FoodItemId)
-            If food.IsBabyFood Then Return True
+            If food IsNot Nothing AndAlso food.IsBabyFood Then Return True
         Next
         Return False
     End Function
@@ -242,7 +242,7 @@ Public Class FoodPrescription
         ' Walks backwards so RemoveAt(x) cannot shift an index that has not been visited yet.
         For x = Me.FoodPrescriptionItems.Count - 1 To 0 Step -1
             food = minfo.GetFoodItem(Me.FoodPrescriptionItems.Item(x).FoodItemId)
-            If food.IsBabyFood Then
+            If food IsNot Nothing AndAlso food.IsBabyFood Then
                 Me.FoodPrescriptionItems.RemoveAt(x)
             End If
         Next
@@ -276,7 +276,7 @@ Public Class FoodPrescription
 
         For x = 0 To Me.FoodPrescriptionItems.Count - 1
             Dim food As FoodItem = minfo.GetFoodItem(Me.FoodPrescriptionItems.Item(x).FoodItemId)
-            If food.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then Return True
+            If food IsNot Nothing AndAlso food.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then Return True
         Next
 
         Return False
@@ -291,7 +291,7 @@ Public Class FoodPrescription
         Dim food As FoodItem
         For x = Me.FoodPrescriptionItems.Count - 1 To 0 Step -1
             food = minfo.GetFoodItem(Me.FoodPrescriptionItems.Item(x).FoodItemId)
-            If food.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
+            If food IsNot Nothing AndAlso food.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
                 Me.FoodPrescriptionItems.RemoveAt(x)
             End If
         Next
@@ -307,7 +307,7 @@ Public Class FoodPrescription
         Dim count As Integer = 0
         For x = Me.FoodPrescriptionItems.Count - 1 To 0 Step -1
             Dim food As FoodItem = minfo.GetFoodItem(Me.FoodPrescriptionItems.Item(x).FoodItemId)
-            If food.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
+            If food IsNot Nothing AndAlso food.BaseFoodCategoryId = WIC.Common.Enums.BaseFoodCategory.Formula Then
                 count += 1
             End If
         Next
