@@ -107,7 +107,12 @@ Public Class ItemPurchaseSizes
                             If PurchSize = 0 Then
                                 Return False
                             Else
+                                Item(PurchSize).RequiredUnits = -99
                                 PurchSize = PurchSize - 1
+                                While PurchSize > 0 AndAlso Item(PurchSize).RequiredUnits = 0
+                                    Item(PurchSize).RequiredUnits = -99
+                                    PurchSize = PurchSize - 1
+                                End While
                                 If Item(PurchSize).RequiredUnits > 0 Then
                                     Item(PurchSize).RequiredUnits = Item(PurchSize).RequiredUnits - 1
                                 Else
@@ -172,11 +177,11 @@ Public Class ItemPurchaseSizes
             If Item(PurchSize).RequiredUnits = -99 Then
                 Dim RequiredList As Decimal = RemBeforeDiv / Item(PurchSize).Quantity
 
-                ' When round is True, CType rounds half to even, so 2.5 gives 2 and 3.5 gives
-                ' 4. When False, two decimals are kept, so 7 / 4 = 1.75 packages clears the
+                ' When round is True, whole packages are taken rounding down, so 2.5 gives 2 and
+                ' 3.5 gives 3. When False, two decimals are kept, so 7 / 4 = 1.75 packages clears the
                 ' amount in one step.
                 If round Then
-                    Item(PurchSize).RequiredUnits = CType(RequiredList, Integer)
+                    Item(PurchSize).RequiredUnits = CType(Math.Floor(RequiredList), Integer)
                 Else
                     Item(PurchSize).RequiredUnits = Math.Round(RequiredList, 2)
                 End If
@@ -228,6 +233,10 @@ Public Class ItemPurchaseSizes
                             Else
                                 Item(PurchSize).RequiredUnits = -99
                                 PurchSize = PurchSize - 1
+                                While PurchSize > 0 AndAlso Item(PurchSize).RequiredUnits = 0
+                                    Item(PurchSize).RequiredUnits = -99
+                                    PurchSize = PurchSize - 1
+                                End While
                                 If Item(PurchSize).RequiredUnits > 0 Then
                                     Item(PurchSize).RequiredUnits = Item(PurchSize).RequiredUnits - 1
                                 Else
