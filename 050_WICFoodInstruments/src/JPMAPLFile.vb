@@ -116,7 +116,7 @@ Public Class JPMAPLFile
             fileText.Append("DT" & theRow.ActionCode.PadLeft(2, "0"c) & theRow.UPCPLUIndicator & UPCLenPadded.PadRight(17, " "c))
             'P3659 as suggested by Fidelity change twicProgramID to 17 characters - end
             'BEGIN P5299-12 - changed to pad the unit of measure 3 characters
-            fileText.Append(theRow.ProductDescription.PadRight(42, " "c) & unitOfMeasure)
+            fileText.Append(theRow.ProductDescription.PadRight(42, " "c).Substring(0, 42) & unitOfMeasure)
             'END P5299-12
             'P3659 as suggested by Fidelity pad the right of ManualAuthHoldInd and insert "0" into positions Category, Subcategory and Quantity - begin
             fileText.Append(theRow.ManualAuthHoldInd & theRow.Category.PadLeft(2, "0"c) & theRow.Subcategory.PadLeft(3, "0"c) & theRow.Quantity.Replace(".", "").PadLeft(5, "0"c))
