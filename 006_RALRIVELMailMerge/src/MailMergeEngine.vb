@@ -445,7 +445,7 @@ Public Class MailMergeEngine
                 ' GetValue throws.
                 Prop = DataSourceType.GetProperty(FieldMapping.PropertyName)
                 If Not Prop.GetValue(DataSource, Nothing) Is Nothing Then
-                    DataSP.Write("""" & Prop.GetValue(DataSource, Nothing) & """" & FieldSeparator)
+                    DataSP.Write("""" & Replace(CStr(Prop.GetValue(DataSource, Nothing)), """", """""") & """" & FieldSeparator)
                 Else
                     DataSP.Write("""""" & FieldSeparator)
                 End If
