@@ -73,6 +73,7 @@ Public Class BenefitvalidatorBase
             Dim key As String = Me.Statewicid & Me.ErrorMsg
             md5 = System.Security.Cryptography.MD5.Create()
             bytes = md5.ComputeHash(System.Text.Encoding.UTF8.GetBytes(key))
+            md5.Dispose()
             Dim code As String = Convert.ToBase64String(bytes)
             Return code
         End Function
@@ -3000,6 +3001,10 @@ Public Class BenefitvalidatorBase
 
                             ItemPurchaseSizes(IPSIndex).RequiredUnits = -99
                             IPSIndex = IPSIndex - 1
+                            While IPSIndex > 0 AndAlso ItemPurchaseSizes(IPSIndex).RequiredUnits = 0
+                                ItemPurchaseSizes(IPSIndex).RequiredUnits = -99
+                                IPSIndex = IPSIndex - 1
+                            End While
 
                             If ItemPurchaseSizes(IPSIndex).RequiredUnits > 0 Then
 
@@ -3221,7 +3226,12 @@ Public Class BenefitvalidatorBase
                                     Exit While
 
                                 Else
+                                    ItemPurchaseSizes(ipsIndex).RequiredUnits = -99
                                     ipsIndex = ipsIndex - 1
+                                    While ipsIndex > 0 AndAlso ItemPurchaseSizes(ipsIndex).RequiredUnits = 0
+                                        ItemPurchaseSizes(ipsIndex).RequiredUnits = -99
+                                        ipsIndex = ipsIndex - 1
+                                    End While
 
                                     If ItemPurchaseSizes(ipsIndex).RequiredUnits > 0 Then
 

@@ -185,6 +185,10 @@ Partial Public Class CheckProcess
               ' Set the index to the preceding purchase size, which is smaller than the original
               ' purchase size.
               intIndex -= 1
+              Do While intIndex > 0 AndAlso ItemPurchaseSizes(intIndex).RequiredUnits = 0
+                ItemPurchaseSizes(intIndex).RequiredUnits = -99
+                intIndex -= 1
+              Loop
 
               ' Check if there is another preceeding purchase size. A preceding purchase size could not
               ' have any units allocated to it otherwise the condition that the original purchase size
