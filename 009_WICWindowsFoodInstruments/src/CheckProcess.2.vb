@@ -435,7 +435,7 @@ Partial Public Class CheckProcess
                         If loopMemberIssuance.BenefitsIssuanceSet.Count > 0 Then
 
                             'if Potential start months is equal to cert start month
-                            If Month(loopMemberIssuance.BenefitsIssuanceSet(0).PrintedFDTU) = Month(loopMemberIssuance.GetTrueCertEffectiveDate) And LocalCache.BusinessRules.GetCreateInitialMonthToMonthBenefit = True Then
+                            If Month(loopMemberIssuance.BenefitsIssuanceSet(0).PrintedFDTU) = Month(loopMemberIssuance.GetTrueCertEffectiveDate) And Year(loopMemberIssuance.BenefitsIssuanceSet(0).PrintedFDTU) = Year(loopMemberIssuance.GetTrueCertEffectiveDate) And LocalCache.BusinessRules.GetCreateInitialMonthToMonthBenefit = True Then
                                 ' The initial month-to-month benefit adds one extra month. For
                                 ' example, 2 additional sets gives 4 months needed here instead of
                                 ' 3.
@@ -481,7 +481,7 @@ Partial Public Class CheckProcess
                     curMemberIssuance.BenefitsIssuanceSet.Sort("PrintedFDTU", SortDirection.Ascending)
                     ' Index 0 exists because memberQualify only holds members whose benefit set
                     ' count was above zero.
-                    If Month(curMemberIssuance.BenefitsIssuanceSet(0).PrintedFDTU) = Month(curMemberIssuance.GetTrueCertEffectiveDate) And LocalCache.BusinessRules.GetCreateInitialMonthToMonthBenefit = True Then
+                    If Month(curMemberIssuance.BenefitsIssuanceSet(0).PrintedFDTU) = Month(curMemberIssuance.GetTrueCertEffectiveDate) And Year(curMemberIssuance.BenefitsIssuanceSet(0).PrintedFDTU) = Year(curMemberIssuance.GetTrueCertEffectiveDate) And LocalCache.BusinessRules.GetCreateInitialMonthToMonthBenefit = True Then
                         curMonth += 1
                     End If
 
