@@ -97,6 +97,7 @@ Public Class CryptographicProvider
         bytes = Encoding.UTF8.GetBytes(value)
 
         Hash = Convert.ToBase64String(provider.ComputeHash(bytes))
+        provider.Dispose()
 
     End Function
 

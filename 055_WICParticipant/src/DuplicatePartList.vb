@@ -331,6 +331,7 @@ Public Class DuplicateParticipantFinder4
         Dim bytes As Byte()
         Dim MD5Obj As New System.Security.Cryptography.MD5CryptoServiceProvider()
         bytes = MD5Obj.ComputeHash(System.Text.Encoding.UTF8.GetBytes(sIn))
+        MD5Obj.Dispose()
         Dim Hash As UInt64 = 0
         Dim AddValue As UInt64
         For I = 0 To 7
