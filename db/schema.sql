@@ -1961,7 +1961,7 @@ GROUP BY C.GOALDESCRIPTION, C.WICSTATUS' AS SQLTEXT;
 -- CaseLoadManager.GetParticipantIssuedFI): by agency, WIC status, amount breastfed (the set's sub-status) and priority, the
 -- participants with a benefit set of each of the eighteen participation months up to the chosen one (CL_Count the chosen
 -- month, CL1_Count the month before ... CL17_Count). The caller fills STARTDATE (the first month, CCYYMM) and ENDDATE (the
--- chosen one); it also replaces STARTCYM1-18, which this text leaves out (STARTCYM1 is the start of STARTCYM10-18).
+-- chosen one); it also replaces STARTCYM1-18, which this text leaves out.
 CREATE VIEW V_PARTICIPANT_FOODINSTRUMENT_ISSUED AS
 SELECT 'SELECT s.AGENCYID AS AgencyID, a.NAME AS AgencyName, s.WICSTATUS AS WICStatus, SUBSTRING(ISNULL(w.Description, ''''), 1, 10) AS WICStatusDesc,
  ISNULL(s.AMOUNTBREASTFED, '''') AS WICSubStatus, SUBSTRING(ISNULL(b.DESCRIPTION, ''''), 1, 20) AS WICSubStatusDesc,

@@ -328,7 +328,6 @@ Partial Public Class CaseLoadManager
 			Else
 				cym = CStr(year) + CStr(month)
 			End If
-			SQLText = SQLText.Replace("STARTCYM1", cym)
 			' STARTCYMn receives cym shifted by offsets 0 through -17, one placeholder per month
 			' of the eighteen-month span.
 			SQLText = SQLText.Replace("STARTCYM2", WIC.Common.Utilities.MonthAddCYM(cym, -1))
@@ -348,6 +347,7 @@ Partial Public Class CaseLoadManager
 			SQLText = SQLText.Replace("STARTCYM16", WIC.Common.Utilities.MonthAddCYM(cym, -15))
 			SQLText = SQLText.Replace("STARTCYM17", WIC.Common.Utilities.MonthAddCYM(cym, -16))
 			SQLText = SQLText.Replace("STARTCYM18", WIC.Common.Utilities.MonthAddCYM(cym, -17))
+			SQLText = SQLText.Replace("STARTCYM1", cym)
 			' STARTDATE uses the same offset as STARTCYM18 and ENDDATE uses cym, so the date range
 			' covers the same eighteen months.
 			SQLText = SQLText.Replace("STARTDATE", WIC.Common.Utilities.MonthAddCYM(cym, -17))

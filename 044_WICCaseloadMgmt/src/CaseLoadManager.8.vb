@@ -42,7 +42,6 @@ Partial Public Class CaseLoadManager
             End If
             ' The numbered STARTCYMDATE tokens must be replaced before STARTCYM further down.
             ' STARTCYM is a prefix of them and would otherwise break each one.
-            SQLText = SQLText.Replace("STARTCYMDATE1", startCYM & "01")
             ' Offsets from startCYM fill the twelve fiscal-month slots in order. Date tokens get
             ' day "01" appended, while the FFCYM tokens stay as bare CYM values.
             SQLText = SQLText.Replace("STARTCYMDATE2", Common.Utilities.MonthAddCYM(startCYM, 1) & "01")
@@ -56,6 +55,7 @@ Partial Public Class CaseLoadManager
             SQLText = SQLText.Replace("STARTCYMDATE10", Common.Utilities.MonthAddCYM(startCYM, 9) & "01")
             SQLText = SQLText.Replace("STARTCYMDATE11", Common.Utilities.MonthAddCYM(startCYM, FiscalYearChangeMonth) & "01")
             SQLText = SQLText.Replace("STARTCYMDATE12", Common.Utilities.MonthAddCYM(startCYM, 11) & "01")
+            SQLText = SQLText.Replace("STARTCYMDATE1", startCYM & "01")
             SQLText = SQLText.Replace("FFCYM01", startCYM)
             SQLText = SQLText.Replace("FFCYM02", Common.Utilities.MonthAddCYM(startCYM, 1))
             SQLText = SQLText.Replace("FFCYM03", Common.Utilities.MonthAddCYM(startCYM, 2))
