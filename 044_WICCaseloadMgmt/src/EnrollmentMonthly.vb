@@ -20,6 +20,7 @@ Public Class EnrollmentMonthly
     Public Const USERNAME As String = "USERNAME"
 
     Private msSelectedCCYYMM As String
+    Private msTempTable As String
 
 
     Private msPrinter As String
@@ -88,18 +89,14 @@ Public Class EnrollmentMonthly
                 msFedStartDate = DetermineFedStartDate(mProcessControl.FederalCurrentYearStartDate, mSelectedYearMonth)
                 msFedStart_CCYYMM = DetermineFedStartCCYYMM(msFedStartDate, mSelectedYearMonth)
             End If
-            Dim lsTempTable As String = "dbo.Case011"
-            ' SELECT INTO fails if the table already exists. A run that threw before the drop
-            ' below would leave the table behind, so it is removed first.
-            DropTable("Case011") 'in case it already exists.
+            ' Each run fills its own table, so runs at the same time do not share one.
+            Dim lsTempTable As String = "dbo.Case011_" & Guid.NewGuid().ToString("N")
+            msTempTable = lsTempTable
             If Len(lsTempTable) > 0 Then
                 InsertRecords(lsTempTable)
 
                 mReportData.SetReportParameters(CreateReportParameters())
                 mReportData.SetReportData(GetDataSet())
-                ' The table is dropped only after GetDataSet has read it. Moving this drop earlier
-                ' would leave the dataset empty.
-                DBHelper.ExecuteNonQuery("Drop table " + lsTempTable)
                 Return mReportData
             Else
                 Return Nothing
@@ -107,6 +104,8 @@ Public Class EnrollmentMonthly
         Catch ex As Exception
             Throw ex
         Finally
+            ' The table is dropped only after GetDataSet has read it, also after a failed step.
+            If msTempTable <> "" Then DropTable(Trim(Replace(msTempTable, "dbo.", "")))
             ' The connection is closed only when no transaction is open, so a caller's transaction
             ' keeps its connection.
             If DBHelper.inTransaction = False AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
@@ -588,7 +587,7 @@ Public Class EnrollmentMonthly
 
             ' Reads the work table created in InsertRecords. It must run before the table is
             ' dropped.
-            loDataSet = DBHelper.ExecuteDataSet("SELECT * FROM dbo.CASE011")
+            loDataSet = DBHelper.ExecuteDataSet("SELECT * FROM " & msTempTable)
 
             loDataSet.Tables(0).TableName = "Enrollment_ttx"
             mReportData.ReportName = msREPORT_NAME

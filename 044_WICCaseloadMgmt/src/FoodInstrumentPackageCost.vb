@@ -33,6 +33,7 @@ Public Class FoodInstrumentPackageCost
 
 	Dim msSelectedCCYYMM As String 'Issued Month, if the month is specified, then the value will be as specify, otherwise the current issue month
        Dim msPrinter As String
+       Dim msRunSuffix As String
        Dim miReportDest As Integer
        Dim msReportLocation As String
        Dim msMonthEndDate As String
@@ -146,16 +147,12 @@ Public Class FoodInstrumentPackageCost
                Dim sTempTableRec As String
 
 
-               sTempTableWrk = "dbo.TableWrk"
-               sTempTableRec = "dbo.TableRec"
-               sTempTable = "dbo.Case017" 'the letters CASE is a key word, therefore it needs to append sql try except....
-
-               ' These are fixed tables in dbo rather than session temp tables. Any left over
-               ' from an earlier run must be dropped first, or CREATE TABLE would fail on the
-               ' existing name.
-               DropTable("TableWrk")
-               DropTable("TableRec")
-               DropTable("Case017")
+               ' These are tables in dbo rather than session temp tables. Each run has its own
+               ' three, so runs at the same time do not share them; they are dropped when it ends.
+               msRunSuffix = "_" & Guid.NewGuid().ToString("N")
+               sTempTableWrk = "dbo.TableWrk" & msRunSuffix
+               sTempTableRec = "dbo.TableRec" & msRunSuffix
+               sTempTable = "dbo.Case017" & msRunSuffix 'the letters CASE is a key word, therefore it needs to append sql try except....
 
                ' With no month-end date, nothing is created or filled. The returned ReportData
                ' then has neither parameters nor rows set by this call.
@@ -203,11 +200,6 @@ Public Class FoodInstrumentPackageCost
                    mReportData.SetReportParameters(CreateReportParameters())
                    mReportData.SetReportData(GetDataSet())
 
-                   'We don't support temp tables with this component, we have to explicitly drop them
-                   'otherwise they will be preserved and cause this process to fail
-                   'See DatabaseAccess.OpenConnection1 method for more information
-                   DBHelper.ExecuteNonQuery("Drop table " & sTempTable)
-
                End If 'end if create table was OK
 
                Return mReportData
@@ -215,6 +207,13 @@ Public Class FoodInstrumentPackageCost
            Catch ex As Exception
                Throw ex
            Finally
+               'We don't support temp tables with this component, we have to explicitly drop them
+               'otherwise they will be preserved and cause this process to fail
+               If msRunSuffix <> "" Then
+                   DropTable("TableWrk" & msRunSuffix)
+                   DropTable("TableRec" & msRunSuffix)
+                   DropTable("Case017" & msRunSuffix)
+               End If
                ' The shared connection is closed only when no transaction is active, so a
                ' caller's open transaction keeps its connection. Every method below ends the same
                ' way.
@@ -2972,7 +2971,7 @@ Public Class FoodInstrumentPackageCost
                ' is why every sort order is two zero-padded digits, so '09' comes before '10'.
                ' AgencyId is not part of the ordering, so rows of different agencies with the
                ' same Method and SortOrder arrive in no fixed order.
-               Dim ds As DataSet = DBHelper.ExecuteDataSet("SELECT * FROM dbo.CASE017 ORDER BY Method, SortOrder")
+               Dim ds As DataSet = DBHelper.ExecuteDataSet("SELECT * FROM dbo.CASE017" & msRunSuffix & " ORDER BY Method, SortOrder")
                Dim dt As DataTable, dc As DataColumn, dr As DataRow, drSource As DataRow
 
                ds.Tables(0).TableName = "FIPackageCost_ttx"

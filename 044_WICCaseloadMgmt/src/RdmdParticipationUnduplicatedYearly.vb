@@ -3,8 +3,8 @@ Imports Wic.Reporting
 Imports Wic.Common
 Imports Wic.Common.Utilities
 ''' <summary>
-''' Yearly redeemed participation report. Results are staged in dbo.Case020, which each run
-''' drops and recreates.
+''' Yearly redeemed participation report. Results are staged in a dbo.Case020 table of the run's
+''' own, which the run creates and drops.
 ''' </summary>
 Public Class RdmdParticipationUnduplicatedYearly
     Inherits CaseLoadReportBase
@@ -17,6 +17,7 @@ Public Class RdmdParticipationUnduplicatedYearly
     Public Const giRPT_BY_ALL As Integer = 3
     ' defines working variables
     Private msSelectedCCYYMM As String
+    Private msTempTable As String
     Private msPrinter As String
     Private miReportDest As Integer
     Private msReportLocation As String
@@ -88,11 +89,9 @@ Public Class RdmdParticipationUnduplicatedYearly
 
             Dim lsTempTable As String
 
-            lsTempTable = "dbo.Case020"
-
-            ' SELECT INTO fails if the table already exists, and a run that threw before the
-            ' final drop leaves it behind.
-            DropTable("Case020")
+            ' Each run fills its own table, so runs at the same time do not share one.
+            lsTempTable = "dbo.Case020_" & Guid.NewGuid().ToString("N")
+            msTempTable = lsTempTable
 
             ' lsTempTable is never empty here, so an empty month-end date alone makes this
             ' return Nothing.
@@ -101,8 +100,6 @@ Public Class RdmdParticipationUnduplicatedYearly
                 InsertRecords(lsTempTable)
                 mReportData.SetReportParameters(CreateReportParameters())
                 mReportData.SetReportData(GetDataSet)
-                ' The table is dropped only after its rows have been copied into mReportData.
-                DBHelper.ExecuteNonQuery("Drop table " & lsTempTable)
                 Return mReportData
             Else
                 Return Nothing
@@ -112,6 +109,9 @@ Public Class RdmdParticipationUnduplicatedYearly
         Catch ex As Exception
             Throw ex
         Finally
+            ' The table is dropped only after its rows have been copied into mReportData, also
+            ' after a failed step.
+            If msTempTable <> "" Then DropTable(Trim(Replace(msTempTable, "dbo.", "")))
             ' keep the connection available during the transaction.
             If DBHelper.inTransaction = False Then
                 If DBHelper.DatabaseConnection.State = System.Data.ConnectionState.Open Then
@@ -341,7 +341,7 @@ Public Class RdmdParticipationUnduplicatedYearly
         Try
 
 
-            queryDS = DBHelper.ExecuteDataSet("SELECT * FROM dbo.Case020")
+            queryDS = DBHelper.ExecuteDataSet("SELECT * FROM " & msTempTable)
 
             queryDS.Tables(0).TableName = "RdmdParticipationUndup_ttx"
             mReportData.ReportName = msREPORT_NAME

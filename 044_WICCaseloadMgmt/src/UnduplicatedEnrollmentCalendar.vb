@@ -86,10 +86,9 @@ Public Class UnduplicatedEnrollmentCalendar
                 msCalYear_CCYY = Left(msCalStart_CCYYMM, 4)
             End If
 
-            sTempTable = "dbo.CASE003"
-            ' SELECT INTO in BuildUnduplicatedSql creates this table and fails if it already
-            ' exists, so a leftover from an earlier run is dropped first.
-            DropTable("CASE003")
+            ' SELECT INTO in BuildUnduplicatedSql creates this table; each run has its own, so
+            ' runs at the same time do not share one.
+            sTempTable = "dbo.CASE003_" & Guid.NewGuid().ToString("N")
             BuildUnduplicatedSql(sTempTable)
 
             'Don't change the order of set report paraemters and set report data 
@@ -439,7 +438,7 @@ Public Class UnduplicatedEnrollmentCalendar
     Private Sub DropTemptable()
         Try
 
-            DropTable(sTempTable)
+            DropTable(Trim(Replace(sTempTable, "dbo.", "")))
         Catch ex As Exception
             Throw (ex)
         End Try
