@@ -310,11 +310,11 @@ Public Class frmCertifyApplicant
 
 			Dim iHouseholdSize As Integer
 
-			' Sorting ascending puts the earliest screening at index 0. The sort is done on
+			' Sorting descending puts the latest screening at index 0. The sort is done on
 			' the participant's own collection, so the adjunctive eligibility code further
-			' down also reads this earliest contact.
+			' down also reads this latest contact.
 			If mParticipant.IncomeContacts.Count > 0 Then
-				mParticipant.IncomeContacts.Sort("ScreenDate", SortDirection.Ascending)
+				mParticipant.IncomeContacts.Sort("ScreenDate", SortDirection.Descending)
 
 				' A Date compared with Nothing tests for Date.MinValue, meaning no screen date
 				' was recorded.
@@ -728,11 +728,11 @@ Public Class frmCertifyApplicant
 				oFilters.Item(0).Value = mParticipant.CertificationRiskFactors(intCount).RiskFactorCode
 				Dim oRiskFactorRef As RiskFactorReferences = oRiskFactorReferences.Search(oFilters)
 				If oRiskFactorRef.Count > 0 Then
-					sbRiskFactors.Append(oRiskFactorRef(0).Description)
-
-					If intCount < mParticipant.CertificationRiskFactors.Count - 1 Then
+					If sbRiskFactors.Length > 0 Then
 						sbRiskFactors.Append(", ")
 					End If
+
+					sbRiskFactors.Append(oRiskFactorRef(0).Description)
 				End If
 			Next
 			oCertNoticeList(0).Riskfactors = sbRiskFactors.ToString()
@@ -1186,6 +1186,7 @@ Public Class frmCertifyApplicant
 						End If
 
 					End If
+					frmSetPrinter.Dispose()
 
 				End If
 			End If
@@ -1291,6 +1292,7 @@ Public Class frmCertifyApplicant
 					ServiceAgents.Instance.ParticipantServicesAgent.UnlockHousehold(mParticipant.Member.HouseholdId, False)
 
 				End If
+				oIssueChecks.Dispose()
 			End If
 
 			' Check if Schedule Appointment was requested
@@ -1322,6 +1324,7 @@ Public Class frmCertifyApplicant
 		Finally
 			Cursor = Cursors.Default
 			btnOK.Enabled = True
+			frmAppointmentsToSchedule.Dispose()
 		End Try
 
 	End Sub
