@@ -55,7 +55,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                 LoadCertificationStep(CertificationStepTypeEnum.VENA)
                 'In the event the step was completed on The Demographics Screen ,
                 'Then force Risk Factors instead
-                If mParticipant.VenaContacts.Count > 0 Then
+                If Not mParticipant.VenaContacts Is Nothing AndAlso mParticipant.VenaContacts.Count > 0 Then
                     'Force Risk Factors
                     mParticipant.CertificationRiskFactors = ServiceAgents.Instance.ParticipantServicesAgent.GetCertificationRiskFactors(mParticipant.Certification.CertificationId)
                 End If
@@ -87,8 +87,8 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                     .StateWicId = mParticipant.Member.StateWicId
                     If Not mParticipant.Certification Is Nothing Then
                         .CertificationId = mParticipant.Certification.CertificationId
+                        .WicStatusCode = mParticipant.Certification.WicStatusCode
                     End If
-                    .WicStatusCode = mParticipant.Certification.WicStatusCode
                     .DateOfBirth = mParticipant.Member.DateOfBirth
                     .CertificationRiskFactors = lCertRiskFactors
                 End With
@@ -179,6 +179,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                     lCertificationHistoryManager = New CertHistoryManager()
                     lCertificationHistoryManager.UpdateCertHistory(mParticipant, CertStepType.SOAPNotes, CertificationStepTypeEnum.SoapNote, True)
                 End If
+                lCreateHealthNoteForm.Dispose()
             Else
                 MsgBox(mResourceManager.GetString(5001D).Replace("#MSG#", NoPermissionForSoapNote), MsgBoxStyle.Exclamation, MessageBoxCaption)
             End If
@@ -222,6 +223,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                     ' returns OK.
                     lCertHisMgr.UpdateCertHistory(mParticipant, CertStepType.EBTHouseholdDemographics, CertificationStepTypeEnum.EBTHouseholdDemographics, True)
                 End If
+                lEBTHouseholdDemoForm.Dispose()
 
             Else
                 MsgBox(mResourceManager.GetString(5001D).Replace("#MSG#", "access EBT Household Demographics."), MsgBoxStyle.Exclamation, MessageBoxCaption)
