@@ -54,12 +54,12 @@ Public Class ZipFileSystemInfo
     '''   Clones the current instance.
     ''' </summary>
     ''' <returns>
-    '''   A reference to the current instance.
+    '''   A copy of the current instance.
     ''' </returns>
     Public Overloads Function Clone() As Object
 
-        ' Return a reference to this
-        Return Me
+        ' Return a copy of this
+        Return Me.MemberwiseClone()
 
     End Function
 
