@@ -195,6 +195,7 @@ Namespace WIC.Common
                 If lpDelegate IsNot Nothing AndAlso Not lpDelegate(Offset, DelegateArgs) Then Return Nothing
                 Offset += 1
             Next
+            If rsObj.RecordCount > 0 Then rsObj.MoveFirst()
             Return rsObj
         End Function
     End Class
