@@ -215,7 +215,7 @@ Public Class FormulaPurchased
         StartMonth = DatePart(DateInterval.Month, DateAdd(DateInterval.Month, 1, EndMonthStartingDate))
         StartYear = DatePart(DateInterval.Year, DateAdd(DateInterval.Month, 1, EndMonthStartingDate))
 
-        Return (DateAdd(DateInterval.Day, -1, DateValue(StartMonth.ToString + "/1/" + StartYear.ToString)))
+        Return (DateAdd(DateInterval.Day, -1, New Date(StartYear, StartMonth, 1)))
 
     End Function
 

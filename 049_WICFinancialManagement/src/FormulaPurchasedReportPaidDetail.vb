@@ -116,7 +116,7 @@ Public Class FormulaPurchasedReportPaidDetail
         Dim LastDayofMonth As Date
         EndMonth = DatePart(DateInterval.Month, DateAdd(DateInterval.Month, 1, EndMonthStartingDate))
         EndYear = DatePart(DateInterval.Year, DateAdd(DateInterval.Month, 1, EndMonthStartingDate))
-        LastDayofMonth = DateAdd(DateInterval.Day, -1, DateValue(EndMonth.ToString & "/" & "1" & "/" & EndYear.ToString))
+        LastDayofMonth = DateAdd(DateInterval.Day, -1, New Date(EndYear, EndMonth, 1))
         Return LastDayofMonth
     End Function
 
