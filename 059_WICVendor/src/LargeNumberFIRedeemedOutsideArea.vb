@@ -311,7 +311,9 @@ Public Class LargeNumberFIRedeemedOutsideArea
     End Sub
 
     Private Sub DropTempTable()
-        DropTable(mTempTableName.Trim)
+        If Len(mTempTableName) > 0 Then
+            DropTable(mTempTableName.Trim)
+        End If
     End Sub
 
     Private Function GetDataset() As DataSet

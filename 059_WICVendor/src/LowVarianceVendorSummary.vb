@@ -483,7 +483,9 @@ Public Class LowVarianceVendorSummary
     ''' </summary>
     Private Sub DropTempTable()
 
-        DropTable(mTempTableName.Trim)
+        If Len(mTempTableName) > 0 Then
+            DropTable(mTempTableName.Trim)
+        End If
 
 
     End Sub

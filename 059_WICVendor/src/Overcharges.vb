@@ -445,7 +445,9 @@ Public Class Overcharges
     Private Sub DropTempTable()
 
 
-        DropTable(mTempTableName.Trim())
+        If Len(mTempTableName) > 0 Then
+            DropTable(mTempTableName.Trim())
+        End If
 
 
     End Sub

@@ -599,7 +599,9 @@ Public Class PercentageOfIncreaseInFIOverPrevMonthRed
 
     Private Sub DropTempTable()
 
-        DropTable(mTempTableName.Trim)
+        If Len(mTempTableName) > 0 Then
+            DropTable(mTempTableName.Trim)
+        End If
     End Sub
 
 End Class

@@ -613,7 +613,9 @@ Public Class VendorErrorAnalysis
 
     Private Sub DropTempTable()
         ' Trim removes any padding on the name returned for the temporary table.
-        DropTable(mTempTableName.Trim)
+        If Len(mTempTableName) > 0 Then
+            DropTable(mTempTableName.Trim)
+        End If
     End Sub
 
 #End Region

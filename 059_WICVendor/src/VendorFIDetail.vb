@@ -594,7 +594,9 @@ Public Class VendorFIDetail
 
 
     Private Shadows Sub DropTempTable()
-        Me.DropTable(mTempTableName.Trim)
+        If Len(mTempTableName) > 0 Then
+            Me.DropTable(mTempTableName.Trim)
+        End If
     End Sub
 #End Region
 End Class
