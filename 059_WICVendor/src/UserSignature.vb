@@ -99,7 +99,7 @@ Public Class UserSignature
 
 
                         readStream.Position = 0
-                        mSignatureImage = Image.FromStream(readStream)
+                        mSignatureImage = Image.FromStream(New IO.MemoryStream(mUncompressedSignatureData))
                     End Using
                 End Using
             End If
@@ -139,7 +139,7 @@ Public Class UserSignature
                         mUncompressedSignatureData = readStream.ToArray()
 
                         readStream.Position = 0
-                        mSignatureImage = Image.FromStream(readStream)
+                        mSignatureImage = Image.FromStream(New IO.MemoryStream(mUncompressedSignatureData))
 
                         'Compress the PNG set signature data with compressed PNG image...
                         Using zipStream As New IO.MemoryStream
