@@ -254,9 +254,9 @@ Partial Public Class VendorManager
 
     'Determine if we should calculate the over 50 vendor prices today
     Public Function DoWeCalculateTheOver50VendorPricesToday(ByVal givenDayOfMonth As Integer) As Boolean
-        ' givenDayOfMonth must exist in the current month. For example, 31 in a 30-day month
-        ' throws ArgumentOutOfRangeException instead of returning False.
-        Dim givenday As Date = New DateTime(Now.Year, Now.Month, givenDayOfMonth)
+        ' A givenDayOfMonth past the end of the current month means its last day, e.g. 31 in a
+        ' 30-day month gives the 30th.
+        Dim givenday As Date = New DateTime(Now.Year, Now.Month, Math.Min(givenDayOfMonth, DateTime.DaysInMonth(Now.Year, Now.Month)))
 
         ' A weekend target moves back to the Friday before it: Sunday minus 2, Saturday minus 1.
         ' Sunday is tested first, so its Friday result never meets the Saturday test. A target of
