@@ -84,7 +84,7 @@ Partial Public Class VendorManager
                 emailList.Append(";")
             Next
 
-            Dim msg As New MailMessage(FromEmailAddress, emailList.ToString)
+            Using msg As New MailMessage(FromEmailAddress, emailList.ToString)
             With msg
                 emailList = New StringBuilder
                 .Subject = "Online Price Survey Processed"
@@ -102,8 +102,10 @@ Partial Public Class VendorManager
                 .Body = emailList.ToString
             End With
             'send email
-            Dim Smtp_Server As New SmtpClient(SmtpServer)
+            Using Smtp_Server As New SmtpClient(SmtpServer)
             Smtp_Server.Send(msg)
+            End Using
+            End Using
 
             SaveOnlinePriceSurveyResponses = True
         Catch ex As Exception
@@ -252,7 +254,7 @@ Partial Public Class VendorManager
                 emailList.Append(";")
             Next
 
-            Dim msg As New MailMessage(FromEmailAddress, emailList.ToString)
+            Using msg As New MailMessage(FromEmailAddress, emailList.ToString)
             With msg
                 emailList = New StringBuilder
                 .Subject = "Online Price Survey Processed"
@@ -270,8 +272,10 @@ Partial Public Class VendorManager
                 .Body = emailList.ToString
             End With
             'send email
-            Dim Smtp_Server As New SmtpClient(SmtpServer)
+            Using Smtp_Server As New SmtpClient(SmtpServer)
             Smtp_Server.Send(msg)
+            End Using
+            End Using
 
             SaveOnlineUPCPriceSurveyResponses = True
         Catch ex As Exception
