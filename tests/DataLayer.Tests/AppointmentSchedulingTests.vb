@@ -32,6 +32,7 @@ Public Class AppointmentSchedulingTests
         helper.ExecuteNonQuery("INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, WICSTATUS, LASTNAME, FIRSTNAME) VALUES ('10000001', '20000001', 'C', 'Lee', 'Ann')")
         AddAppointment(1, "0900", 30, 1)
         AddAppointment(2, "0900", 60, 2)
+        AddAppointment(3, "1430", 30, 1)
 
         ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
         Dim clinic As New WIC.Security.Location
@@ -46,6 +47,8 @@ Public Class AppointmentSchedulingTests
         ' 9:15 overlaps both columns, so a third opens.
         Assert.Equal(3, form.GetResourceColumn(1, NewAppointment("09:15 AM", 15)))
         Assert.True(form.IsScheduled)
+        ' 2:30 PM falls on column 1's 14:30-15:00, so it goes to the next column.
+        Assert.Equal(2, form.GetResourceColumn(1, NewAppointment("02:30 PM", 30)))
     End Sub
 
     ''' <summary>The day's time rows (005 frmAppointmentScheduling.GetTimeSlice) run from opening to the last slice that starts
