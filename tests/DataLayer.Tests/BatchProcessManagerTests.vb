@@ -98,6 +98,24 @@ Public Class BatchProcessManagerTests
         Assert.Equal("29", helper.ExecuteScalar("SELECT ERRORMSGID FROM BANKEXCEPTIONS WHERE SERIALNO = '00770002'"))
     End Sub
 
+    ''' <summary>The three-month rolling average sets each peer group's maximum price of an item from that peer group's
+    ''' own paid instruments of the type, not every peer group's to the last one's.</summary>
+    <Fact>
+    Public Sub TheRollingAverageSetsEachPeerGroupsMaximumPriceFromItsOwnPaidInstruments()
+        Dim helper = mServer.NewHelper()
+        ' The bank file case pays an instrument of no type in a peer group; the average reads every paid type.
+        helper.ExecuteNonQuery("UPDATE FOODINSTRUMENT SET FOODINSTRUMENTTYPE = 'RA0' WHERE FOODINSTRUMENTTYPE IS NULL AND PAIDDATE IS NOT NULL")
+        For Each row In {New Object() {9101, 1, 10}, New Object() {9102, 2, 20}}
+            helper.ExecuteNonQuery(String.Format("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, PROGRAMCODE, DELIVERYSYSTEMTYPE, FOODINSTRUMENTTYPE, PEERGROUP, PAIDAMT, PAIDDATE) VALUES ({0}, '0', 'E', 'RA1', {1}, {2}, '{3:yyyy-MM-dd}')", row(0), row(1), row(2), Today.AddDays(-7)))
+            helper.ExecuteNonQuery(String.Format("INSERT INTO FOODINSTRUMENTITEM (FOODINSTRUMENTID, DISTRIBUTIONITEMID) VALUES ({0}, 203)", row(0)))
+        Next
+
+        Call New BatchProcessManager().Calculate3MonthRollingAverage()
+
+        Assert.Equal(10D, CDec(helper.ExecuteScalar("SELECT MAXPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 1 AND DISTRIBUTIONITEMID = 203")))
+        Assert.Equal(20D, CDec(helper.ExecuteScalar("SELECT MAXPRICE FROM PEERGROUPFOODITEM WHERE PEERGROUP = 2 AND DISTRIBUTIONITEMID = 203")))
+    End Sub
+
     <Fact>
     Public Sub AStuckJobsFilesAreClearedAndTheInterrogatorLogListsEveryProcessUntilPurged()
         Dim manager As New BatchProcessManager()
