@@ -37,6 +37,42 @@ Public Class CaseLoadManagerTests
         Assert.Equal("Unknown", other.TermReasonDesc)
     End Sub
 
+    <Fact>
+    Public Sub TheDualParticipationCasesListEachPairWithTheSecondMembersOwnMonthAlsoWhenItHasNoMeasurement()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO HOUSEHOLD (HOUSEHOLDID, ADDRESS, LOCALMUNICIPALITYID) VALUES ('D0000001', '5 Elm Street', '0001')")
+        For Each id In {"D0000011", "D0000012"}
+            helper.ExecuteNonQuery(String.Format("INSERT INTO MEMBER (STATEWICID, HOUSEHOLDID, WICSTATUS) VALUES ('{0}', 'D0000001', 'C')", id))
+            helper.ExecuteNonQuery(String.Format("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTEFFECTIVEDATE) VALUES ({1}, '{0}', '2026-10-01')", id, 9700 + CInt(id.Substring(6))))
+        Next
+        helper.ExecuteNonQuery("INSERT INTO ANTHROPCONTACT (STATEWICID, MEASUREMENTDATE, WEIGHTPOUNDS, WEIGHTOUNCES) VALUES ('D0000011', '2026-10-01', 30, 4)")
+        For Each pair In {("D0000011", "D0000012", 202611), ("D0000012", "D0000011", 202612)}
+            helper.ExecuteNonQuery(String.Format("INSERT INTO DUPLICATEENROLLPARTICIPATION (STATEWICID1, LASTNAME1, FIRSTNAME1, GENDER1, DATEOFBIRTH1, STATEWICID2, LASTNAME2, FIRSTNAME2, GENDER2, DATEOFBIRTH2, PARTICIPATIONCYM, PARTAGENCYID, PARTSERVICESITEID) VALUES ('{0}', 'Lee', 'Ana', 'F', '2024-01-01', '{1}', 'Lee', 'Ana', 'F', '2024-01-01', {2}, '010', '011')", pair.Item1, pair.Item2, pair.Item3))
+        Next
+
+        Dim items = New CaseLoadManager().GetDualPartcipationCasesItems().Cast(Of DualParticipationCasesListItem)().Where(Function(i) i.StateWicId1.StartsWith("D")).ToList()
+
+        Assert.Equal({"D0000011", "D0000012"}, items.Select(Function(i) i.StateWicId1).OrderBy(Function(i) i))
+        Dim first = items.Single(Function(i) i.StateWicId1 = "D0000011")
+        Assert.Equal(202612, first.ParticipationCYM2)
+        Assert.Equal(New Date(2026, 12, 1), first.PartStartDate2)
+    End Sub
+
+    <Fact>
+    Public Sub TheFoodPrescriptionStateTotalsLeaveTheHiddenAgencysParticipantsOutOfTheStatusTotal()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("INSERT INTO FOODITEM (FOODITEMID, DESCRIPTION, ACTIVE) VALUES (9801, 'Whole milk', 'Y')")
+        helper.ExecuteNonQuery("INSERT INTO FOODPRESCRIPTIONTYPEITEM (FOODPRESCRIPTIONTYPEID, FOODITEMID, QUANTITY) VALUES (9801, 9801, 2)")
+        For Each member In {("P0000011", "010"), ("P0000012", "88")}
+            helper.ExecuteNonQuery(String.Format("INSERT INTO MEMBER (STATEWICID, AGENCYID) VALUES ('{0}', '{1}')", member.Item1, member.Item2))
+            helper.ExecuteNonQuery(String.Format("INSERT INTO FOODPRESCRIPTION (STATEWICID, PRESCRIPTIONDATE, WICSTATUS, FOODPRESCRIPTIONTYPEID) VALUES ('{0}', '2019-03-15', 'C', 9801)", member.Item1))
+        Next
+
+        Dim state = New CaseLoadManager().GetFoodPrescriptionReportItems(Nothing, New Date(2019, 3, 31), New Date(2019, 3, 1)).Cast(Of FoodPrescriptionReportListItem)().Single(Function(i) i.FoodPrescriptionTypeId = 9801)
+
+        Assert.Equal({1, 1}, {CInt(state.ParticipantCount), CInt(state.TotalForStatus)})
+    End Sub
+
 End Class
 
 ''' <summary>P9 Calculate Estimated Eligible Caseload (060 frmEstimatedEligibleCaseload, frmAddMonth: a new month).</summary>
