@@ -71,4 +71,11 @@ Public Class DefaultPrescriptionTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AFoodItemIsFoundByIdAfterALookupByBaseCategory()
+        Dim info As New WIC.FoodInstruments.FoodInfo()
+        Assert.Equal(101, info.GetFoodItem("1").FoodItemId)
+        Assert.Equal("Milk, gallon", info.FoodItemDescription(101))
+    End Sub
+
 End Class
