@@ -103,6 +103,15 @@ Public Class EbtAccountJobTests
         End Using
     End Sub
 
+    ''' <summary>F5 the EBT issuance window's second issuance, printed before the first one's last date to use: it starts today.</summary>
+    <Fact>
+    Public Sub ALaterIssuancePrintedBeforeTheEarlierOneEndsStartsToday()
+        Dim ds As New WIC.FoodInstruments.dsEBTIssuance()
+        ds.Aggregated.AddAggregatedRow("30000001", "Evan", "Park", "1", "2026-01-01", "2026-01-31", "01", "001", "Milk", "1", "GAL", "2026-01-01", False, "1", "0")
+        ds.Aggregated.AddAggregatedRow("30000001", "Evan", "Park", "2", "2026-02-01", "2026-02-28", "01", "001", "Milk", "1", "GAL", "2026-01-15", False, "1", "0")
+        Assert.Equal(Date.Today, New WIC.FoodInstruments.EBTIssuance(ds).GetIssuancePrintedFDTU(2))
+    End Sub
+
     ''' <summary>
     ''' F5 Benefit Management > Resolve EBT Issuances... at an online clinic (011 IssueChecks after a failed EBT send): the
     ''' agent reads the participant service's answer as the return code (a household without an EBT account: ProcedureError,
