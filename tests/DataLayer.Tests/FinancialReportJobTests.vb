@@ -139,4 +139,23 @@ Public Class FinancialReportJobTests
         Assert.Equal("State Total#ZZZ 1 1 1 25", String.Join(" ", row("RptLocation"), row("CumCountFIIssued"), row("CumCountFIPending"), row("CumCountFIOutstanding"), CDbl(row("CumSumObligationAmtOutstanding"))))
     End Sub
 
+    ''' <summary>
+    ''' Fm4: the close-out summary of a month (049 WICCloseoutSummary) holds the month's checks paid without issuance in one
+    ''' row, whatever agencies and clinics their sets name.
+    ''' </summary>
+    <Fact>
+    Public Sub TheCloseoutSummaryHoldsTheMonthsChecksPaidWithoutIssuanceInOneRow()
+        Dim db = mServices.NewCentralHelper()
+        db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE) VALUES (70811, '00000101', '010', '011', 'C', '2032-05-02')")
+        db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTSET (FOODINSTRUMENTSETID, STATEWICID, AGENCYID, SERVICESITEID, WICSTATUS, ISSUEDDATE) VALUES (70812, '00000102', '020', '021', 'C', '2032-05-02')")
+        db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE) VALUES (70811, 70811, '0', '10079', 20, '2032-05-10')")
+        db.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, PROGRAMCODE, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE) VALUES (70812, 70812, '0', '10079', 30, '2032-05-11')")
+        Dim data As New WIC.Reporting.ReportData()
+        Dim xml As String = ServiceInstance.FinancialServices().GetWICCloseoutSummaryReportData(WIC.Common.InvokedFromTypeEnum.UserInterface, "203205", "State WIC Office")
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(xml, CType(data, Object))
+
+        Dim row As DataRow = data.GetReportData().Tables("WICCloseoutSummary_ttx").Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("AGENCYNAME")) = "Paid Without Issuance")
+        Assert.Equal("2 50", String.Join(" ", row("CHKCOUNTTOTAL"), CDbl(row("CHKAMTTOTAL"))))
+    End Sub
+
 End Class
