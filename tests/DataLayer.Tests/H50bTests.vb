@@ -45,6 +45,20 @@ Public Class H50bTests
     End Sub
 
     ''' <summary>
+    ''' Send Form Letters (064 frmVendorLetterGenerationCustom): an e-mail server host whose port is closed refuses the
+    ''' connection at once, and is not available to the vendor letters.
+    ''' </summary>
+    <Fact>
+    Public Sub TheEmailServerRefusingTheConnectionIsNotAvailableToTheVendorLetters()
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        server.Start()
+        Dim port As String = CType(server.LocalEndpoint, Net.IPEndPoint).Port.ToString()
+        server.Stop()
+        WIC.ServiceAgents.ServiceInstance.VendorServices().Url = mServices.Url & "Wic.Services/VendorServices.asmx"
+        Assert.False(WIC.ServiceAgents.Instance.VendorServicesAgent().IsEmailServerAvailable("127.0.0.1", port))
+    End Sub
+
+    ''' <summary>
     ''' The vendor folder's address manager, Lookup (061 frmAddressLookup): the addresses kept whose line holds what was
     ''' typed, with their id, which the address edited takes to share the address picked.
     ''' </summary>
