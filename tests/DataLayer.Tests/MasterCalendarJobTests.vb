@@ -142,4 +142,14 @@ Public Class MasterCalendarJobTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub HoursNarrowedToCloseBeforeAnAppointmentEndsAreFoundToCutIntoIt()
+        Dim day As Date = mMonday.AddDays(35)
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO APPOINTMENT (APPOINTMENTID, AGENCYID, SERVICESITEID, APPOINTMENTDATE, APPOINTMENTTIME, APPOINTMENTTYPEID, APPOINTMENTRESOURCEID, STATEWICID, HOUSEHOLDID, DURATION, RESOURCECOLUMN, APPOINTMENTKEPT) VALUES (13701, '010', '011', '" & day.ToString("yyyy-MM-dd") & "', '1545', 1, 1, '20000001', '10000001', 30, 1, 'N')")
+
+        ' As frmUpdateBusinessHours asks when 8:00 AM-5:00 PM closes at 4:00 PM instead: the 3:45 PM appointment runs to 4:15 PM.
+        Assert.True(ServiceInstance.CalendarServices.AppointmentsScheduledForDateTime("010", "011", day, "1600", "1700"))
+        Assert.False(ServiceInstance.CalendarServices.AppointmentsScheduledForDateTime("010", "011", day, "1615", "1700"))
+    End Sub
+
 End Class
