@@ -102,4 +102,56 @@ Public Class RebateJobTests
         Assert.Equal(0, report.GetReportData(False, True).GetReportData().Tables(0).Rows.Count)
     End Sub
 
+    ''' <summary>A balance-forward transaction, which Add writes without an invoice id, is listed (049 DBRebateAcctTran.GetListBalFwd).</summary>
+    <Fact>
+    Public Sub ABalanceForwardTransactionAddedWithoutAnInvoiceIsListedWithItsAmount()
+        Dim added As New DBRebateAcctTran() With {.SupplierID = 9031, .TranTypeCd = DBRebateAcctTran.gsEXTERNALID_REBATE_ACCT_TRANS_BALANCEFWD, .TranDt = "12/01/2026", .TranAmt = 40, .Remarks = "Balance forward"}
+        added.Add()
+        Dim listed As New DBRebateAcctTran() With {.SupplierID = 9031, .TranTypeCd = DBRebateAcctTran.gsEXTERNALID_REBATE_ACCT_TRANS_BALANCEFWD}
+
+        Assert.True(listed.GetListBalFwd())
+        Dim row As DBRebateAcctTrans = CType(listed.REBATE_ACCOUNT_TRANSACTIONs(1), DBRebateAcctTrans)
+        Assert.Equal(0, row.InvoiceID)
+        Assert.Equal(40.0, row.TranAmt)
+    End Sub
+
+    ''' <summary>An invoice item is named after its own product, whatever the product's id (049 FinancialManager.GetRebateInvoiceInfo).</summary>
+    <Fact>
+    Public Sub AnInvoiceItemIsNamedAfterItsOwnProduct()
+        Dim helper = mServer.NewHelper()
+        For Each sql As String In {
+            "INSERT INTO REBATESUPPLIER (SUPPLIERID, SUPPLIERNAME) VALUES (9032, 'Soy Foods')",
+            "INSERT INTO REBATEMFCTRPRODUCT (SUPPLIERID, PRODUCTID, BASEFOODCATEGORYID, UOMCD, PRODUCTDESC) VALUES (9032, 5, 'IF', 'CN', 'Soy formula 12.9 oz')",
+            "INSERT INTO REBATEINVOICE (INVOICEID, SUPPLIERID, INVOICEDT, REDEEMEDYR, REDEEMEDMO) VALUES (9032, 9032, '12/15/2026', 2026, 11)",
+            "INSERT INTO REBATEINVOICEITEM (INVOICEID, INVOICESEQ, SUPPLIERID, PRODUCTID, ISSUEYR, ISSUEMO, REBATEPERUNIT, UNITS) VALUES (9032, 1, 9032, 5, 2026, 11, 2.5, 3)"}
+            helper.ExecuteNonQuery(sql)
+        Next
+
+        Dim info As RebateInvoiceInfo = New FinancialManager().GetRebateInvoiceInfo(9032)
+
+        Assert.Equal("Soy formula 12.9 oz", info.RebateInvoiceItems(0).ProductName)
+    End Sub
+
+    ''' <summary>An invoice that adjusts an earlier one shows the earlier invoice's units on its item line (049 RptRebateInvoice).</summary>
+    <Fact>
+    Public Sub AnAdjustingInvoiceShowsTheUnitsOfTheInvoiceItAdjusts()
+        Dim helper = mServer.NewHelper()
+        For Each sql As String In {
+            "INSERT INTO REBATESUPPLIER (SUPPLIERID, SUPPLIERNAME) VALUES (9041, 'Formula Maker')",
+            "INSERT INTO REBATEMFCTRPRODUCT (SUPPLIERID, PRODUCTID, BASEFOODCATEGORYID, UOMCD, PRODUCTDESC) VALUES (9041, 6, 'IF', 'CN', 'Milk formula 12.4 oz')",
+            "INSERT INTO REBATEINVOICE (INVOICEID, SUPPLIERID, INVOICEDT, REDEEMEDYR, REDEEMEDMO, INVOICEUNITS, INVOICEAMT, INVOICEBEGINBAL, INVOICEENDBAL) VALUES (9041, 9041, '11/05/2026', 2026, 10, 3, 7.5, 0, 7.5)",
+            "INSERT INTO REBATEINVOICEITEM (INVOICEID, INVOICESEQ, SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, ISSUEYR, ISSUEMO, REBATEPERUNIT, UNITS) VALUES (9041, 1, 9041, 9, 1, 6, 2026, 10, 2.5, 3)",
+            "INSERT INTO REBATEINVOICE (INVOICEID, SUPPLIERID, INVOICEDT, REDEEMEDYR, REDEEMEDMO, ADJTOINVOICEID, INVOICEUNITS, INVOICEAMT, INVOICEBEGINBAL, INVOICEENDBAL, NBRBREASTFED, NBRNONBREASTFED, EXPRESSMAILREF) VALUES (9042, 9041, '12/05/2026', 2026, 10, 9041, 2, 5, 7.5, 12.5, 1, 2, 'EM1')",
+            "INSERT INTO REBATEINVOICEITEM (INVOICEID, INVOICESEQ, SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, ISSUEYR, ISSUEMO, REBATEPERUNIT, UNITS) VALUES (9042, 1, 9041, 9, 1, 6, 2026, 10, 2.5, 5)"}
+            helper.ExecuteNonQuery(sql)
+        Next
+
+        Dim report As New RptRebateInvoice() With {.InvoiceID = 9042, .NumberBreastfed = 1, .NumberNonBreastfed = 2, .ExpressMailRef = "EM1"}
+        Dim table As String = ""
+        Dim invoice As DataTable = report.GetRebateInvoiceReportData(table).GetReportData().Tables(0)
+
+        Dim line As DataRow = invoice.Rows.Cast(Of DataRow)().First(Function(r) CStr(r("LineType")) = "1" AndAlso CLng(r("Invoice_Nbr")) = 9042)
+        Assert.Equal("3 5 2", String.Join(" ", CLng(line("OrigCalculatedUnitsPurchased")), CLng(line("CurCalculatedUnitsPurchased")), CLng(line("AdjCalculatedUnitsPurchased"))))
+    End Sub
+
 End Class
