@@ -78,6 +78,19 @@ Public Class RefUtilStateJobTests
     End Sub
 
     <Fact>
+    Public Sub AUPCStoredWithLeadingZerosIsDeleted()
+        ' U1 UPC List > Delete: a code kept zero-padded to twelve digits goes with its APL types.
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO EbtAuthorizedUpc (UPCCD, STATECD) VALUES ('011110000917', 'ZZ')")
+        central.ExecuteNonQuery("INSERT INTO EBTUPCAPLTYPE (UPCCD, STATECD, APLTYPE) VALUES ('011110000917', 'ZZ', 1)")
+        Dim sent As String = Nothing
+        Call New Translator().toXML(New WIC.FoodInstruments.UPC With {.UpcCd = "011110000917", .StateCd = "ZZ"}, sent)
+        ServiceInstance.FoodInstrumentServices().DeleteUPC(sent)
+        Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EbtAuthorizedUpc WHERE UPCCD = '011110000917'")))
+        Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM EBTUPCAPLTYPE WHERE UPCCD = '011110000917'")))
+    End Sub
+
+    <Fact>
     Public Sub ALegalAndALocalMunicipalityAreSaved()
         ' U3 Counties: a legal municipality at an altitude the window lists, and a local municipality in it.
         Dim legal As New WIC.Utilities.LegalMunicipality With {.LegalMunicipalityId = "0007", .CountyCode = "001", .Name = "LAKESIDE", .MunicipalityFipscode = "00700",
