@@ -206,4 +206,16 @@ Public Class ReferenceUtilityJobTests
         Assert.All(limits.BASEFOODCATEGORYLIMITS.Rows.Cast(Of DataRow)(), Sub(row) Assert.Contains(CStr(row("Distribution")), offered))
     End Sub
 
+    <Fact>
+    Public Sub AWideBannerImageGetsAPreviewThumbnail()
+        ' As the images and logos window previews a new image: a 400 x 3 banner fitted into its 100 x 60 button.
+        Using banner As New System.Drawing.Bitmap(400, 3), stream As New IO.MemoryStream()
+            banner.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
+
+            Using thumbnail As System.Drawing.Image = WIC.Common.Compression.ImageCompressor.CreateThumbnail(stream, 100, 60)
+                Assert.Equal(New System.Drawing.Size(100, 1), thumbnail.Size)
+            End Using
+        End Using
+    End Sub
+
 End Class
