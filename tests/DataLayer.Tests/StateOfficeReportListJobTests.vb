@@ -89,6 +89,16 @@ Public Class StateOfficeReportListJobTests
     End Sub
 
     ''' <summary>
+    ''' Redeemed Food Instruments/Expenditures at the state: the month's redeemed dollars keep their cents.
+    ''' </summary>
+    <Fact>
+    Public Sub RedeemedExpendituresKeepTheCentsOfTheMonthsRedeemedDollars()
+        Exec("INSERT INTO CASELOADCOUNT (PARTICIPATIONCYM, STATEWICID, PROGRAMCODE, AGENCYID, SERVICESITEID, WICSTATUS, PRIORITY, COUNTFIREDEEMED, SUMFIREDEEMED) VALUES ({0:yyyyMM}, 'X0000001', '0', '010', '011', 'C', '3', 2, 12.34)", mMonth)
+        Dim rows = ReportRows(ServiceInstance.CaseLoadServices().GetRdmdFIExpendituresReportData(mMonth.ToString("yyyyMM"), InvokedFromTypeEnum.WIC, "", StateOfficeReportEnum.State))
+        Assert.Equal(12.34D, CDec(rows.Single()(MonthName(mMonth.Month, True) & "Dol")))
+    End Sub
+
+    ''' <summary>
     ''' EBT Issuance Reconciliation: the benefit items this system issued in the period, by household, category and
     ''' subcategory, read into the window's data set; the EBT processor has no record of them, a discrepancy.
     ''' </summary>
