@@ -12,4 +12,16 @@ Public Class CertificationStepTests
         End Using
     End Sub
 
+    ''' <summary>Issue 137: Cancel (or the close box) on a step with OK and Cancel (Demographics, Health Info, Referrals) reaches
+    ''' the guided script as Cancel: the step's closing no longer turns it into OK, which the script took as a completed step.</summary>
+    <Fact>
+    Public Sub ACancelledDemographicsStepClosesWithCancel()
+        Using stepWindow As New WIC.CertGuidedScript.frmCertificationStep()
+            stepWindow.CertificationStep = WIC.Participant.CertificationStepTypeEnum.Demographics
+            stepWindow.DialogResult = System.Windows.Forms.DialogResult.Cancel
+            GetType(System.Windows.Forms.Form).GetMethod("OnFormClosed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(stepWindow, {New System.Windows.Forms.FormClosedEventArgs(System.Windows.Forms.CloseReason.UserClosing)})
+            Assert.Equal(System.Windows.Forms.DialogResult.Cancel, stepWindow.DialogResult)
+        End Using
+    End Sub
+
 End Class
