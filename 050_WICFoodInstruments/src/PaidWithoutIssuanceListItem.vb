@@ -11,9 +11,9 @@ Public Class PaidWithoutIssuanceListItem
     Private mSerialNo As String
     Private mPaidDate As DateTime
     ''' <summary>
-    ''' Held as Integer, so a fractional paid amount cannot be stored here.
+    ''' Held as Decimal, so the cents of a paid amount are kept.
     ''' </summary>
-    Private mPaidAmount As Integer
+    Private mPaidAmount As Decimal
 #End Region
 
 #Region " Public Instance Properties "
@@ -33,11 +33,11 @@ Public Class PaidWithoutIssuanceListItem
             mPaidDate = Value
         End Set
     End Property
-    Public Property PaidAmount() As Integer
+    Public Property PaidAmount() As Decimal
         Get
             Return mPaidAmount
         End Get
-        Set(ByVal Value As Integer)
+        Set(ByVal Value As Decimal)
             mPaidAmount = Value
         End Set
     End Property

@@ -53,7 +53,7 @@ Public Class H55fTests
 
         Dim items = New WIC.FoodInstruments.FoodInstrumentsManager().GetListOfPaidItemsWithoutIssuance(3, 2031)
 
-        Assert.Equal({"P0000562:18"}, items.Cast(Of WIC.FoodInstruments.PaidWithoutIssuanceListItem).Select(Function(i) i.SerialNo & ":" & i.PaidAmount))
+        Assert.Equal({"P0000562:18.00"}, items.Cast(Of WIC.FoodInstruments.PaidWithoutIssuanceListItem).Select(Function(i) i.SerialNo & ":" & i.PaidAmount))
     End Sub
 
 End Class

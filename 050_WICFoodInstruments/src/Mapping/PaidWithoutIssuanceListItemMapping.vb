@@ -21,8 +21,8 @@ Namespace Mapping
             .Add(New FieldMapping("SerialNo", "SerialNo", False, "String", DRALENIA.BPDS.DataAccess.DataType.Text, 8))
             .Add(New FieldMapping("PaidDate", "PaidDate", False, "Date", DRALENIA.BPDS.DataAccess.DataType.Date, 0))
 
-            ' Int32 holds whole numbers only, unlike the Decimal PaidAmount in the redemption log.
-            .Add(New FieldMapping("PaidAmount", "PaidAmount", False, "Int32", DRALENIA.BPDS.DataAccess.DataType.Number, 0, FieldMapping.FieldTypeEnum.None))
+            ' Decimal keeps the cents, like the Decimal PaidAmount in the redemption log.
+            .Add(New FieldMapping("PaidAmount", "PaidAmount", False, "Decimal", DRALENIA.BPDS.DataAccess.DataType.Number, 0, FieldMapping.FieldTypeEnum.None))
 
          End With
 
