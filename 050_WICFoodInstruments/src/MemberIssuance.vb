@@ -809,7 +809,7 @@ Public Class MemberIssuance
                 End If
             Next
 
-            If trueCertEffDate = Nothing Then
+            If trueCertEffDate = Nothing AndAlso System.Diagnostics.Debugger.IsAttached Then
                 System.Diagnostics.Debugger.Break()
             End If
 
