@@ -58,7 +58,7 @@ Partial Class dsFoodItemLimits
             ' Matches on all five key columns so an existing limit is overwritten in place instead
             ' of adding a duplicate row.
             For Each R As FoodItemLimitsRow In Rows
-                If R.FoodItemID = foodItemID AndAlso R.WICSTATUS = CatRow.WICSTATUS AndAlso _
+                If R.RowState <> DataRowState.Deleted AndAlso R.FoodItemID = foodItemID AndAlso R.WICSTATUS = CatRow.WICSTATUS AndAlso _
                   R.AGECATEGORYID = CatRow.AGECATEGORYID AndAlso R.BREASTFEEDINGAMOUNT = CatRow.BREASTFEEDINGAMOUNT AndAlso _
                   R.Multiples = CatRow.Multiples Then
                     foodRow = R
