@@ -23,8 +23,9 @@ Partial Public Class dsRiskFactorAssociations
                     ' An added row has no stored key yet, so the original key is cleared.
                     Common.modDBHelper.SetOriginalKeyToNothing(cls)
                 Case DataRowState.Modified
-                    Me.CopyClass(R, cls)
+                    Me.CopyClassDeleted(R, cls)
                     Common.modDBHelper.CopyCurrentKeyToOriginalKey(cls)
+                    Me.CopyClass(R, cls)
             End Select
             Return cls
         End Function
