@@ -147,6 +147,7 @@ Public Class InventoryReportListItem
         Me.mSubClassUseType = ""
         Me.mSubClassUseDescription = ""
         Me.mSubClassTypeDescription = ""
+        Me.ManufacturerName = ""
         ' ReceivedDate starts at Date.MinValue until it is assigned.
         Me.mReceivedDate = Date.MinValue
         Me.mQuantity = 0
