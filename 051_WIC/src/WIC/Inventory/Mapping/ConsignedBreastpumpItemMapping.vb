@@ -25,7 +25,7 @@ Public Class ConsignedBreastpumpItemMapping
             .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("LocationId", "LOCATIONID", False, "Int32",  DRALENIA.BPDS.DataAccess.DataType.Int , 0 ) )
             .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("SerialNumber", "SERIALNUMBER", False, "String",  DRALENIA.BPDS.DataAccess.DataType.Char , 20 ) )
             .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("Status", "STATUS", False, "String",  DRALENIA.BPDS.DataAccess.DataType.Char , 1 ) )
-            .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("StatusDate", "STATUDDATE", False, "Date",  DRALENIA.BPDS.DataAccess.DataType.Date , 0 ) )
+            .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("StatusDate", "STATUSDATE", False, "Date",  DRALENIA.BPDS.DataAccess.DataType.Date , 0 ) )
             .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("LocationName", "LOCATIONNAME", False, "String",  DRALENIA.BPDS.DataAccess.DataType.Char , 80 ) )
             .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("ProductId", "PRODUCTID", False, "Int32",  DRALENIA.BPDS.DataAccess.DataType.Int , 0 ) )
             .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("Disposition", "DISPOSITION", False, "String",  DRALENIA.BPDS.DataAccess.DataType.Char , 135 ) )
