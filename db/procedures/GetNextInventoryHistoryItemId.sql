@@ -3,7 +3,7 @@
 -- number of KeyCode 'INVENTORYITEMHISTORY' in SEQNUMBERS (the key table of GetNextValue; a new KeyCode starts at
 -- 1).
 -- The ValueGenerator calls it on insert, through the batch SqlBuilder writes:
---     Exec dbo.GetNextInventoryHistoryItemId '<machine id>', @InventoryHistoryItemId output
+--     Exec dbo.GetNextInventoryHistoryItemId '<machine id>', @InventoryItemHistoryId output
 -- MachineId is taken and not stored (one key table serves every machine).
 -- Parameters: @MachineId varchar(100), @key int OUTPUT
 SET NOCOUNT ON;

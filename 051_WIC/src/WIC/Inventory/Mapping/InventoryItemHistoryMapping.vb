@@ -24,9 +24,9 @@ Namespace WIC.Inventory.Mapping
                 .Parameters.Add("MachineId", Utilities.GetMachineId)
                 ' Passed empty; the function's result lands in the property named by
                 ' OutputPropertyName below.
-                .Parameters.Add("InventoryHistoryItemId", "")
+                .Parameters.Add("InventoryItemHistoryId", "")
                 .On = DRALENIA.BPDS.ValueGenerator.Mode.InsertAction
-                .OutputPropertyName = "InventoryHistoryItemId"
+                .OutputPropertyName = "InventoryItemHistoryId"
             End With
 
             With maps
