@@ -27,7 +27,7 @@ Public Class InventoryReturnedItemMapping
 
                 'Add Parameters to be passed into the Sequence 
                 .Parameters.Add("MachineId", WIC.Common.Utilities.GetMachineId())
-                .Parameters.Add("InventoryItemId", "")
+                .Parameters.Add("InventoryReturnedItemId", "")
 
                 'Set On to generate alues On Insert
                 .On = DRALENIA.BPDS.ValueGenerator.Mode.Insert
@@ -35,7 +35,7 @@ Public Class InventoryReturnedItemMapping
                 'Set OutputPropertyName to the Control Property which gets the incoming value. 
                 'Leave out if the pk and the field Name are the same !
                 '-------------------------------------------------------------------
-                .OutputPropertyName = "InventoryItemId"
+                .OutputPropertyName = "InventoryReturnedItemId"
             End With
 
             .Add(New FieldMapping("InventoryReturnedItemId", "INVENTORYRETURNEDITEMID", True, "Int32", DataType.i_, 0, InventoryReturnedIdMapping))
