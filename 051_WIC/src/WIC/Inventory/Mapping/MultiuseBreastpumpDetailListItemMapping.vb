@@ -25,7 +25,7 @@ Public Class MultiuseBreastpumpDetailListItemMapping
             .Add(New FieldMapping("BrandType", "BrandType", False, "String", DataType.s, 30))
             ' Properties SubClassUseCode and SubClassUseType read columns SubClassUse and
             ' SubClassType, named differently from the inventory report view.
-            .Add(New FieldMapping("SubClassUseCode", "SubClassUse", False, "Date", DataType.s, 135))
+            .Add(New FieldMapping("SubClassUseCode", "SubClassUse", False, "String", DataType.s, 135))
             .Add(New FieldMapping("SubClassUseType", "SubClassType", False, "String", DataType.s, 135))
             .Add(New FieldMapping("Status", "Status", False, "String", DataType.s, 1))
             .Add(New FieldMapping("InventoryStatus", "InventoryStatus", False, "String", DataType.s, 559))
