@@ -71,15 +71,14 @@ Public Class OrderItemReceivedMapping
                                   DataType.Integer, _
                                   0, _
                                   FieldMapping.FieldTypeEnum.RequiredField))
-            ' ReceivedDate carries the same CreateDate field type as CREATEDTTM below, not the
-            ' plain date mapping used elsewhere.
+            ' ReceivedDate is a plain required field, so the receipt date supplied is stored as given.
             .Add(New FieldMapping("ReceivedDate", _
                                   "RECEIVEDDATE", _
                                   False, _
                                   "Date", _
                                   DataType.DateTime, _
                                   0, _
-                                  FieldMapping.FieldTypeEnum.CreateDate))
+                                  FieldMapping.FieldTypeEnum.RequiredField))
             ' User id audit columns are sized 20 characters.
             .Add(New FieldMapping("CreateUserId", _
                                   "CREATEUSERID", _
