@@ -207,6 +207,7 @@ Public Class JPMWICActivityImport
             End If
             Throw (ex)
         Finally
+            myTextFieldParser.Close()
             ' Runs on every path, so the connection is closed and disposed after each
             ' ImportFile call.
             With insertCmd.Connection
