@@ -183,6 +183,7 @@ Public Class QualatiaRequestBase
         ' PadRight only lengthens the value. "PC01" becomes "PC01" plus 12 spaces (16
         ' characters), but a name longer than 16 is kept whole.
         mTERMINAL_ID = computerName.PadRight(16)
+        USER_ID = userID
         mCLINIC_ID = clinicID
         mLOCAL_AGENCY_ID = agencyID
 
