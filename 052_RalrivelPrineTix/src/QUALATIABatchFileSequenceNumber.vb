@@ -73,6 +73,11 @@ Public Class QUALATIABatchFileSequenceNumber : Inherits BusinessManagerBase
 
         DBHelper.ExecuteNonQuery(strSQL)
 
+        ' Gaps below the requested number can leave the remaining maximum too low, so reserve it.
+        If GetNextSequenceNumber(batchTransType) < newSeqNum Then
+          ResetSequenceNumber(batchTransType, newSeqNum)
+        End If
+
       Else
         'If the new Seq num is higher, you have to insert a "dummy" record
         '  that effectively "Reserves" those numbers.
