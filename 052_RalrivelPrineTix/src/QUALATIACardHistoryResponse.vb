@@ -7,8 +7,8 @@ Imports System.Xml.Serialization
 <XmlRoot(ElementName:="CARD_HISTORY_REPLY", Namespace:="http://jpmc.com/cnws/schemas")>
 Public Class QUALATIACardHistoryResponse
     ''' <summary>
-    ''' START_DATE and END_DATE also start empty, so reading either one before a valid date has been
-    ''' assigned throws InvalidCastException.
+    ''' START_DATE and END_DATE also start empty, and reading either one before a valid date has been
+    ''' assigned returns an empty string.
     ''' </summary>
     Private mSTATE_ID As String = String.Empty
     Private mDEVICE_ID As String = String.Empty
@@ -195,15 +195,20 @@ Public Class QUALATIACardHistoryResponse
             ' The stored text is parsed and then reformatted using the current culture. As a
             ' result, the value returned or serialized is culture-formatted text, not the original
             ' digits.
+            If String.IsNullOrEmpty(mStartDate) Then Return String.Empty
             Return CStr(CDate(mStartDate))
         End Get
         Set(ByVal value As String)
             ' Eight digits are taken as year, month and day and then slashed. For example,
             ' "12345678" becomes "1234/5678" and then "1234/56/78", because the second insert
             ' lands after the first slash.
+            If String.IsNullOrEmpty(value) Then
+                mStartDate = String.Empty
+                Exit Property
+            End If
             If value.Length = 8 AndAlso IsNumeric(value) Then value = value.Insert(4, "/").Insert(7, "/")
-            ' An empty element in a reply has length 0 and is rejected here, which makes
-            ' deserialization fail. A Nothing value fails earlier, when Length is read.
+            ' An empty element or a Nothing value leaves the date empty above; other text
+            ' shorter than eight characters is rejected here.
             If value.Length < 8 Then Throw New InvalidCastException("Start Date must convert to a valid date")
             ' IsDate follows the current culture, so the values it accepts depend on the machine's
             ' regional settings.
@@ -215,9 +220,14 @@ Public Class QUALATIACardHistoryResponse
     <XmlElement(ElementName:="END_DATE")>
     Public Property END_DATE() As String
         Get
+            If String.IsNullOrEmpty(mEndDate) Then Return String.Empty
             Return CStr(CDate(mEndDate))
         End Get
         Set(ByVal value As String)
+            If String.IsNullOrEmpty(value) Then
+                mEndDate = String.Empty
+                Exit Property
+            End If
             If value.Length = 8 AndAlso IsNumeric(value) Then value = value.Insert(4, "/").Insert(7, "/")
             If value.Length < 8 Then Throw New InvalidCastException("End Date must convert to a valid date")
             If Not IsDate(value) Then Throw New InvalidCastException("End Date must convert to a valid date")
