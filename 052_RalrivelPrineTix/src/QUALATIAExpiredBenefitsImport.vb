@@ -62,6 +62,7 @@ Public Class QUALATIAExpiredBenefitsImport
         Dim sqlcmd As SqlClient.SqlCommand
         Dim insertString As New StringBuilder
         Dim inTransaction As Boolean
+        Dim fileCleared As Boolean
         Dim tp As TextFieldParser
         Dim inputFileName As String
         Dim lineCounter As Integer
@@ -138,7 +139,10 @@ Public Class QUALATIAExpiredBenefitsImport
                     lineFields = tp.ReadFields
                     If sqlcmd.Connection.State <> ConnectionState.Open Then sqlcmd.Connection.Open()
                     If Not inTransaction Then
-                        sqlcmd.CommandText = "BEGIN TRANSACTION; DELETE FOODINSTRUMENTITEMDETAIL WHERE FILENAME = '" & inputFileName.Replace("'", "''") & "'; "
+                        sqlcmd.CommandText = "BEGIN TRANSACTION; "
+                        If Not fileCleared Then
+                            sqlcmd.CommandText &= "DELETE FOODINSTRUMENTITEMDETAIL WHERE FILENAME = '" & inputFileName.Replace("'", "''") & "'; DELETE SUMebtFOODINSTRUMENTITEMDETAIL WHERE FILENAME = '" & inputFileName.Replace("'", "''") & "'; "
+                        End If
                         sqlcmd.ExecuteNonQuery()
                         inTransaction = True
                         mHasDetailRecords = True
@@ -207,6 +211,7 @@ Public Class QUALATIAExpiredBenefitsImport
                         sqlcmd.CommandText = "COMMIT TRANSACTION;"
                         sqlcmd.ExecuteNonQuery()
                         inTransaction = False
+                        fileCleared = True
                     End If
                 Else
                     tp.ReadLine()
@@ -244,6 +249,7 @@ Public Class QUALATIAExpiredBenefitsImport
 
         Finally
             ' Runs on every exit path and disposes the connection that ProNumCmd also uses.
+            If tp IsNot Nothing Then tp.Close()
             sqlcmd.Connection.Close()
             sqlcmd.Connection.Dispose()
         End Try
