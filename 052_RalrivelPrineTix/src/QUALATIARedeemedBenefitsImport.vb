@@ -218,7 +218,8 @@ Public Class QUALATIARedeemedBenefitsImport
 					' file without DT lines opens no transaction and deletes nothing.
 					If Not begunTrans Then ' remove previous detail records with this file name
 						sqlCmd.CommandText = "BEGIN TRANSACTION; " & _
-															"DELETE FOODINSTRUMENTITEMREDEEMED WHERE FILENAME = '" & CDS_Version.Replace("'", "''") & "'; "
+															"DELETE FOODINSTRUMENTITEMREDEEMED WHERE FILENAME = '" & CDS_Version.Replace("'", "''") & "'; " & _
+															"DELETE SUMEBTFOODINSTRUMENTITEMREDEEMED WHERE FILENAME = '" & CDS_Version.Replace("'", "''") & "'; "
 						sqlCmd.ExecuteNonQuery()
 						begunTrans = True
 						mHasDetailRecords = True ' at this point we have determined that this file contains detail records
@@ -360,6 +361,7 @@ Public Class QUALATIARedeemedBenefitsImport
 			End If
 			Throw ex
 		Finally
+			If reader IsNot Nothing Then reader.Close()
 			sqlCmd.Connection.Close()
 			sqlCmd.Connection.Dispose()
 		End Try
