@@ -199,9 +199,8 @@ Partial Public Class QUALATIATransaction
             htRequest.ContentType = JPMSOAPContentType
             htRequest.Accept = JPMSOAPAccept
             htRequest.Method = JPMSOAPMethod
-            ' The length is counted in characters. It equals the bytes the StreamWriter sends only
-            ' when every character encodes as a single byte.
-            htRequest.ContentLength = MessageText.Length
+            ' The length is the UTF-8 byte count, which is what the StreamWriter sends.
+            htRequest.ContentLength = Encoding.UTF8.GetByteCount(MessageText)
             ' The business rule is in seconds and Timeout takes milliseconds, so 30 becomes 30000.
             htRequest.Timeout = EBTTimeOut * 1000
             postStream = New StreamWriter(htRequest.GetRequestStream)
@@ -210,9 +209,10 @@ Partial Public Class QUALATIATransaction
             postStream.Close()
             Dim sentDate As Date = Date.Now
             Dim cnt As Integer
-            ' Only timeouts are retried, and up to three GetResponse calls are made on the same
-            ' request. A protocol error stops the loop and keeps the error response so its body
-            ' can still be read. Any other WebException goes to the outer Catch, which logs 9999.
+            ' A timed-out request is aborted and cannot be asked again, and the benefit message is not
+            ' sent a second time, so a timeout ends the loop with 9997. A protocol error stops the loop
+            ' and keeps the error response so its body can still be read. Any other WebException goes
+            ' to the outer Catch, which logs 9999.
             For cnt = 1 To 3
                 Try
                     webResp = CType(htRequest.GetResponse, HttpWebResponse)
@@ -226,11 +226,10 @@ Partial Public Class QUALATIATransaction
                     Else
                         ' Handle the various exceptions
                         If InStr(webEx.Message.ToUpper, "TIMED OUT") > 0 Then
-                            ' After the third timeout webResp stays Nothing and myResp stays
-                            ' empty, so 9997 is the outcome that gets logged.
-                            If cnt = 3 Then
-                                myOutcome = 9997
-                            End If
+                            ' webResp stays Nothing and myResp stays empty, so 9997 is the
+                            ' outcome that gets logged.
+                            myOutcome = 9997
+                            Exit For
                         Else
                             Throw webEx
                         End If
@@ -333,7 +332,7 @@ Partial Public Class QUALATIATransaction
             htRequest.ContentType = JPMSOAPContentType
             htRequest.Accept = JPMSOAPAccept
             htRequest.Method = JPMSOAPMethod
-            htRequest.ContentLength = MessageText.Length
+            htRequest.ContentLength = Encoding.UTF8.GetByteCount(MessageText)
             htRequest.KeepAlive = False
             htRequest.Timeout = EBTTimeOut * 1000
 
@@ -550,8 +549,8 @@ Partial Public Class QUALATIATransaction
                   "WHERE UniqueMessageID = " & UniqueMessageID
 
             If BatchTransaction Then
-                sql.Replace("EbtTransactionLog", "EbtBatchTransactionLog")
-                sql = sql & "AND BatchTransactionType = '" & SqlText(TransactionTypeID) & "'"
+                sql = sql.Replace("EbtTransactionLog", "EbtBatchTransactionLog")
+                sql = sql & " AND BatchTransactionType = '" & SqlText(TransactionTypeID) & "'"
             End If
 
             DBHelper.ExecuteNonQuery(sql)
