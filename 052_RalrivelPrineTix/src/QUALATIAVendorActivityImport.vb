@@ -181,8 +181,9 @@ Public Class QUALATIAVendorActivityImport
             End If
             Throw (ex)
         Finally
-            ' Runs on every path, so the connection is closed and disposed after each
+            ' Runs on every path, so the parser and the connection are closed after each
             ' ImportFile call.
+            myTextFieldParser.Close()
             With insertCmd.Connection
                 .Close()
                 .Dispose()
