@@ -55,7 +55,7 @@ Partial Public Class BusinessRules
     ''' <summary>
     ''' Each getter reads one category and converts its VALUE. A failed lookup or conversion is
     ''' rethrown to the caller with no default put in its place, except for a missing row in
-    ''' GetInfantBloodwork.
+    ''' GetInfantBloodwork, GetCaptureTribe and UseLocalReferralReferences.
     ''' </summary>
     Public Shared Function GetDspChildrenUnder5ChecksNotEligibleMsgs() As Boolean
         Dim Rule As StateBusinessRule
@@ -642,6 +642,7 @@ Partial Public Class BusinessRules
         Dim Rule As StateBusinessRule
         Try
             Rule = GetBusinessRule(BusinessRulesTypeEnum.brtCaptureTribe, True, True)
+            If Rule Is Nothing Then Return False
 
             Dim ret As Boolean = ConvertStringToBoolean(Rule.Value)
             Return ret
@@ -656,6 +657,7 @@ Partial Public Class BusinessRules
         Dim Rule As StateBusinessRule
         Try
             Rule = GetBusinessRule(BusinessRulesTypeEnum.brtReferralLocalExtAgency, True, True)
+            If Rule Is Nothing Then Return False
             Dim ret As Boolean = ConvertStringToBoolean(Rule.Value)
             Return ret
         Catch ex As Exception
