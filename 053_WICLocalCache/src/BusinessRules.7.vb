@@ -340,7 +340,8 @@ Partial Public Class BusinessRules
         Dim stateBusinessRuleObj As StateBusinessRule = Nothing
         Try
             stateBusinessRuleObj = BusinessRules.GetBusinessRule(BusinessRulesTypeEnum.BatchIssuanceLdtuLookAheadDays)
-            Integer.TryParse(stateBusinessRuleObj.Value, businessRuleValue)
+            Dim parsedValue As Integer
+            If Integer.TryParse(stateBusinessRuleObj.Value, parsedValue) Then businessRuleValue = parsedValue
         Finally
             If Not stateBusinessRuleObj Is Nothing Then stateBusinessRuleObj = Nothing
         End Try
