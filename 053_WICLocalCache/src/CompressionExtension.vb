@@ -59,7 +59,15 @@ Public Class CompressionSoapExtension
                 ' stream.
                 gZipOutStream.Close()
             Case SoapMessageStage.BeforeDeserialize
-                Dim gZipInputStream As New ICSharpCode.SharpZipLib.GZip.GZipInputStream(oldStream)
+                ' Buffer the whole response so it can be re-read if it turns out not to be gzip.
+                Dim rawStream As New MemoryStream
+                count = oldStream.Read(readBuf, 0, readBuf.Length)
+                While count > 0
+                    rawStream.Write(readBuf, 0, count)
+                    count = oldStream.Read(readBuf, 0, readBuf.Length)
+                End While
+                rawStream.Seek(0, SeekOrigin.Begin)
+                Dim gZipInputStream As New ICSharpCode.SharpZipLib.GZip.GZipInputStream(rawStream)
                 ' Copy the SOAP message.
                 count = 2048
                 While (True)
@@ -75,12 +83,14 @@ Public Class CompressionSoapExtension
                         ' Try to read uncompressed SOAP message. 
                         ' This usually happens while exception handling.
 
-                        count = oldStream.Read(readBuf, 0, readBuf.Length)
-                        If count > 0 Then
+                        newStream.SetLength(0)
+                        rawStream.Seek(0, SeekOrigin.Begin)
+                        count = rawStream.Read(readBuf, 0, readBuf.Length)
+                        While count > 0
                             newStream.Write(readBuf, 0, count)
-                        Else
-                            Exit While
-                        End If
+                            count = rawStream.Read(readBuf, 0, readBuf.Length)
+                        End While
+                        Exit While
                     End Try
 
                 End While
