@@ -1085,6 +1085,8 @@ Public Class Dictionary
                 Return SNAPACTION
             Case DictionaryCategoryEnum.dcVendorPhoneType
                 Return VNDPHONETYPE
+            Case DictionaryCategoryEnum.dcFederalSanction
+                Return FEDERALSACTION
             Case DictionaryCategoryEnum.dcVendorComplianceBuyDoneBy
                 Return VENDORCOMPLIANCEBUYDONEBY
             Case DictionaryCategoryEnum.dcVendorEventClosingType
