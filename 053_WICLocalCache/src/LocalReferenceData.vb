@@ -1051,10 +1051,10 @@ Public Class LocalReferenceData
                 strFile = DataPath & Path.DirectorySeparatorChar & tab.TableName.ToLower.Trim & ".xml"
                 If File.Exists(strFile) Then
                     Dim fi As New FileInfo(strFile)
-                    ' The attribute is cleared only when ReadOnly is the only attribute set;
-                    ' combined flags such as ReadOnly with Archive do not match.
-                    If fi.Attributes = FileAttributes.ReadOnly Then
-                        fi.Attributes = FileAttributes.Normal
+                    ' The ReadOnly flag is cleared whenever it is set, and any other flags
+                    ' such as Archive are kept.
+                    If (fi.Attributes And FileAttributes.ReadOnly) = FileAttributes.ReadOnly Then
+                        fi.Attributes = fi.Attributes And Not FileAttributes.ReadOnly
                     End If
                 End If
 
@@ -1216,10 +1216,10 @@ Public Class LocalReferenceData
 
 
         ' DataTypeName is the full .NET type name, such as System.Int32. Numbers are written
-        ' with ToString in the current culture.
+        ' in the invariant culture.
         Select Case DataTypeName.ToLower
-            Case "system.int", "system.decimal", "system.int16", "system.single", "system.double", "system.int32"
-                Return Value.ToString
+            Case "system.int", "system.decimal", "system.int16", "system.single", "system.double", "system.int32", "system.int64"
+                Return Convert.ToString(Value, System.Globalization.CultureInfo.InvariantCulture)
 
             Case "system.string"
                 ' Single quotes are doubled, so it's becomes 'it''s'.
@@ -1227,11 +1227,12 @@ Public Class LocalReferenceData
 
             Case "system.datetime", "system.date"
                 Dim tmpDate As DateTime = CType(Value, DateTime)
-                ' Uses a 12-hour clock with an AM/PM marker. The / separator and the marker
-                ' follow the current culture.
-                Return "'" & tmpDate.ToString("yyyy/MM/dd hh:mm:ss tt") & "'"
-            ' Any other type, such as Boolean or Int64, puts the word NOTSUPPORTED into the
-            ' statement as is.
+                ' Uses a 12-hour clock with an AM/PM marker, in the invariant culture, so the / separator
+                ' and the marker are always written.
+                Return "'" & tmpDate.ToString("yyyy/MM/dd hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture) & "'"
+            Case "system.boolean"
+                Return IIf(CBool(Value), "1", "0").ToString
+            ' Any other type puts the word NOTSUPPORTED into the statement as is.
             Case Else
                 ' Unsupported type
                 Return "NOTSUPPORTED"
