@@ -119,9 +119,9 @@ Public Class DictionaryListItem
 
     Private Sub InitObject(ByVal catagoryID As Dictionary.DictionaryCategoryEnum, ByVal categoryName As String, ByVal externalID As String, ByVal description As String, ByVal sortValue As String, ByVal active As String, ByVal systemDefined As String, ByVal hidden As String)
         Me.CategoryID = catagoryID
-        ' This runs after CategoryID, so the given name replaces the enum name that setter stored,
-        ' and an empty name leaves Category empty.
-        Me.mCategoryName = categoryName
+        ' This runs after CategoryID, so a given name replaces the enum name that setter stored,
+        ' and an empty name keeps the enum name.
+        If Not String.IsNullOrEmpty(categoryName) Then Me.mCategoryName = categoryName
         Me.ExternalID = externalID
         Me.Description = description
         ' A sort value that is not a whole number, such as "abc" or "1.5", leaves SortValue at 0.
