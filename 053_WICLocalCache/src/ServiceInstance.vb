@@ -466,6 +466,9 @@ Public Class ServiceInstance
             If Not mParticipantServices Is Nothing Then
                 mParticipantServices.Credentials = creds
             End If
+            If Not mVendorAlertService Is Nothing Then
+                mVendorAlertService.Credentials = creds
+            End If
         Catch eX As Exception
             Throw eX
         End Try
