@@ -199,7 +199,7 @@ Public Class WordProcessingDocument
 	End Sub
 
 	Public Overloads Sub Save(ByVal sPath As String)
-		If Not IO.Directory.Exists(System.IO.Path.GetDirectoryName(sPath)) Then
+		If Not String.IsNullOrEmpty(System.IO.Path.GetDirectoryName(sPath)) AndAlso Not IO.Directory.Exists(System.IO.Path.GetDirectoryName(sPath)) Then
 			System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(sPath))
 		End If
 		Using oFS As FileStream = File.Open(sPath, FileMode.Create)
@@ -344,7 +344,7 @@ Public Class WordProcessingDocument
 	End Sub
 
 	Public Sub AppendImage(ByVal sPath As String)
-		Using oFS As FileStream = File.Open(sPath, FileMode.Open)
+		Using oFS As FileStream = File.Open(sPath, FileMode.Open, FileAccess.Read)
 			AppendImage(oFS, System.IO.Path.GetFileName(sPath))
 		End Using
 	End Sub
@@ -427,7 +427,7 @@ Public Class WordProcessingDocument
 					New DocumentFormat.OpenXml.Drawing.Wordprocessing.Inline(
 						New DocumentFormat.OpenXml.Drawing.Wordprocessing.Extent() With {.Cx = lEMUX, .Cy = lEMUY},
 						New DocumentFormat.OpenXml.Drawing.Wordprocessing.EffectExtent() With {.LeftEdge = CType(0L, Int64Value), .TopEdge = CType(0L, Int64Value), .RightEdge = CType(0L, Int64Value), .BottomEdge = CType(0L, Int64Value)},
-						New DocumentFormat.OpenXml.Drawing.Wordprocessing.DocProperties() With {.Id = CType(1UI, UInt32Value), .Name = "Picture1"},
+						New DocumentFormat.OpenXml.Drawing.Wordprocessing.DocProperties() With {.Id = CType(Body.Descendants(Of DocumentFormat.OpenXml.Drawing.Wordprocessing.DocProperties)().Select(Function(d) If(d.Id IsNot Nothing AndAlso d.Id.HasValue, d.Id.Value, 0UI)).DefaultIfEmpty(0UI).Max() + 1UI, UInt32Value), .Name = "Picture1"},
 						New DocumentFormat.OpenXml.Drawing.Wordprocessing.NonVisualGraphicFrameDrawingProperties(
 							New DocumentFormat.OpenXml.Drawing.GraphicFrameLocks() With {.NoChangeAspect = CType(True, BooleanValue)}),
 						New DocumentFormat.OpenXml.Drawing.Graphic(
@@ -620,7 +620,7 @@ Public Class WordProcessingDocument
 				If oNoComp Is Nothing Then
 					Return True
 				Else
-					Return Not DocumentFormat.OpenXml.OnOffValue.ToBoolean(oNoComp.Val)
+					Return oNoComp.Val IsNot Nothing AndAlso Not DocumentFormat.OpenXml.OnOffValue.ToBoolean(oNoComp.Val)
 				End If
 			Else
 				Return True
@@ -663,10 +663,10 @@ Public Class WordProcessingDocument
 
 			For i = 0 To Texts.Count - 1
 				Dim oNodes As IEnumerable(Of System.Xml.Linq.XElement)
-				' Reverse buffers all descendants first, so the helper can replace or insert
+				' Reverse buffers the w:t descendants first, so the helper can replace or insert
 				' w:t nodes without breaking this enumeration. Nodes are visited from last to
 				' first.
-				oNodes = oDoc.Descendants.Reverse
+				oNodes = oDoc.Descendants.Where(Function(n) n.Name.LocalName.ToLower = "t").Reverse
 				For Each oNode As System.Xml.Linq.XElement In oNodes
 					ReplaceText(oNode, Texts(i), ReplacementTexts(i), Compare)
 				Next
@@ -687,10 +687,11 @@ Public Class WordProcessingDocument
 				Next
 			End If
 			' The edited tree replaces the XML of the main part, and then the package is
-			' reopened over the stream.
-			Using oXmlwriter As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(MainDocumentPart.GetStream(FileMode.Create, FileAccess.Write))
+			' closed and reopened over the stream.
+			Using oXmlwriter As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(MainDocumentPart.GetStream(FileMode.Create, FileAccess.Write), New System.Xml.XmlWriterSettings() With {.CloseOutput = True})
 				oDoc.Save(oXmlwriter)
 			End Using
+			WordDocument.Close()
 			LinkWordDocument()
 		End If
 	End Sub
