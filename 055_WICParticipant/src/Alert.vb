@@ -89,14 +89,14 @@ Public Class Alert
 
     Public Property ActiveDate() As Date
         Get
-            ' Formatting to "MM/dd/yyyy" and parsing it back drops the time of day. For example, a
+            ' Taking only the date part drops the time of day. For example, a
             ' stored 3:45 PM value comes back as midnight of the same date.
-            Return CDate(mActiveDate.ToString("MM/dd/yyyy"))
+            Return mActiveDate.Date
         End Get
         Set(ByVal Value As Date)
             ' The setter strips the time as well, so the stored value is always midnight of the
             ' given date.
-            mActiveDate = CDate(Format(Value, "MM/dd/yyyy"))
+            mActiveDate = Value.Date
         End Set
     End Property
 
