@@ -122,6 +122,7 @@ Public Class BreastfeedingHistory
             If ds.BFReasonsStoppedHistory IsNot Nothing Then
                 ' Makes one procedure call per stop-reason row, each with a newly built command.
                 For Each bfReasonStoppedRow As dsBFHistory.BFReasonsStoppedHistoryRow In ds.BFReasonsStoppedHistory
+                    If cmd IsNot Nothing Then cmd.Dispose()
                     cmd = New SqlCommand("dbo.uspInsertIntoBFReasonsStoppedHistory")
                     cmd.CommandType = CommandType.StoredProcedure
 
