@@ -243,7 +243,7 @@ Public Class CertificationDueDetailListItem
        End Property
 
        ''' <summary>
-       ''' The value is written as "MM/dd/yyyy" and parsed back, which drops the time of day. A
+       ''' Only the date part of the value is kept, which drops the time of day. A
        ''' value at 2:30 PM is stored as midnight of the same day.
        ''' </summary>
        Public Property CertificationDueDate() As Date
@@ -251,7 +251,7 @@ Public Class CertificationDueDetailListItem
                Return mCertificationDueDate
            End Get
            Set(ByVal Value As Date)
-               mCertificationDueDate = CDate(Value.ToString("MM/dd/yyyy"))
+               mCertificationDueDate = Value.Date
            End Set
        End Property
        Public Property FirstName() As String
