@@ -31,7 +31,7 @@ Public Class Certifications
                    ' If no certification is valid, the one with the latest EffectiveDate is
                    ' returned instead.
                    Sort("EffectiveDate", DRALENIA.BPDS.DataAccess.SortDirection.Descending)
-                   Return Item(0)
+                   If Count > 0 Then Return Item(0) Else Return Nothing
                Else
                    Return Nothing
                End If
