@@ -143,6 +143,7 @@ Public Class DuplicateParticipantFinder4
     End Sub
 
     Public Sub RunCalculations()
+        mBuckets.Clear()
         For R = 0 To mDS.uspGetDuplicateParticipantData.Rows.Count - 1
             Dim Row As dsuspGetDuplicateParticipantData.uspGetDuplicateParticipantDataRow = mDS.uspGetDuplicateParticipantData.Rows(R)
             ' A fresh describer for each row. Its descriptors combine one key per test in
