@@ -398,6 +398,8 @@ Public Class EBTAccountBalance
             If DBHelper.inTransaction = False AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                 DBHelper.DatabaseConnection.Close()
             End If
+            If cmdIssuanceData IsNot Nothing Then cmdIssuanceData.Dispose()
+            daIssuanceData.Dispose()
         End Try
     End Sub
 
@@ -425,11 +427,11 @@ Public Class EBTAccountBalance
                 ' Issuance rows with no participants get a voidable quantity of 0.
                 If CurrentIssuanceView(i).Item("NumParticipants") > 0 Then
 
-                    ' Reads the void row at the same position as the issuance row. This
-                    ' assumes CurrentVoid holds a row for every position of CurrentIssuance,
-                    ' in the same category and subcategory order. Otherwise the indexing fails
-                    ' or pairs rows of different categories.
-                    If CurrentVoidView(i).Item("EbtIssuanceNbr") = 0 Then
+                    ' Reads the void row with the same category and subcategory as the
+                    ' issuance row. Without such a row the issued quantity is the base.
+                    issuanceQuantitySelectedRows = ds.CurrentVoid.Select("PK_VoidCategory=" & CurrentIssuanceView(i).Item("PK_Category") & " AND " & _
+                                            "PK_VoidSubCategory=" & CurrentIssuanceView(i).Item("PK_SubCategory"))
+                    If issuanceQuantitySelectedRows.Count = 0 OrElse issuanceQuantitySelectedRows(0).Item("EbtIssuanceNbr") = 0 Then
                         ' When EbtIssuanceNbr is 0 the issued quantity is the base, otherwise
                         ' the remaining quantity is. A multi-participant row is split per
                         ' participant.
