@@ -374,7 +374,7 @@ Public Class EBTBenefitMessage
             SqlText(StateWicId) & "', " & _
             0 & ", " & _
             0 & ", '" & _
-            7 & "', '" & _
+            SqlText(ErrorCode) & "', '" & _
             SqlText(mUserID) & "',Getdate(), '" & _
             SqlText(mUserID) & "', " & _
             "GetDate())"
