@@ -26,7 +26,7 @@ Public Class EBTCardSignature
             mSQL.Append(vbTab & vbTab & vbTab & "AgencyID,ServiceSiteID,StateWicID,ProxyID,PAN,ESignature,FirstName, LastName, " & vbCrLf)
             mSQL.Append(vbTab & vbTab & vbTab & "CreateUserID,CreateDate,ModifyUserID,ModifyDate) " & vbCrLf)
             mSQL.Append("     VALUES " & vbCrLf)
-            mSQL.Append("           ((select isnull(MAX(signatureID),0) + 1 from dbo.ebtcardsignature), " & vbCrLf)
+            mSQL.Append("           ((select isnull(MAX(signatureID),0) + 1 from dbo.ebtcardsignature WITH (UPDLOCK, HOLDLOCK)), " & vbCrLf)
             mSQL.Append("            '{AgencyID}','{ClinicID}','{StateWicID}','{ProxyID}','{PAN}','{Signature}','{FirstName}','{LastName}', " & vbCrLf)
             mSQL.Append("            '{UserID}',GetDate(),'{UserID}',GetDate()) " & vbCrLf)
             mSQL.Append("Select MAX(signatureID) from dbo.ebtcardsignature ")
