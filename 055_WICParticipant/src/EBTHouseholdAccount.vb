@@ -531,8 +531,9 @@ Public Class EBTHouseholdAccount
       If Not .IsPhoneNumberNull Then
         ' A stored 0 and a blank household phone count as equal, so a missing phone is not
         ' reported as a change. A null PhoneNumber is never compared.
-        If .PhoneNumber.ToString <> participant.Household.Telephone1 AndAlso Not (.PhoneNumber = 0 And participant.Household.Telephone1.Trim.Length = 0) Then
-          .PhoneNumber = participant.Household.Telephone1
+        Dim phoneDigits As String = DigitsOnly(participant.Household.Telephone1)
+        If .PhoneNumber.ToString <> phoneDigits AndAlso Not (.PhoneNumber = 0 And phoneDigits.Length = 0) Then
+          .PhoneNumber = If(phoneDigits.Length > 0, Convert.ToInt64(phoneDigits), 0L)
           CheckForQUALATIAChanges = True
         End If
       End If
@@ -818,6 +819,16 @@ Public Class EBTHouseholdAccount
     Me.BrokenRules.Add(Rule.LevelTypeEnum.Error, AccountType & " account doesn't exist in the dataset.", "", "")
     Throw New BusinessObjectException(Me.BrokenRules)
   End Sub
+
+  Private Shared Function DigitsOnly(ByVal value As String) As String
+    Dim digits As New StringBuilder
+    For Each c As Char In value
+      If c >= "0"c AndAlso c <= "9"c Then
+        digits.Append(c)
+      End If
+    Next
+    Return digits.ToString()
+  End Function
 
   Private Function GetPriAltIndicator(ByVal householdAccountType As EBTHouseholdAccountActionCode) As String
     ' Every action code other than the primary setup command maps to the alternate indicator,
