@@ -1,5 +1,6 @@
 Imports Wic.Common
 Imports System.Text
+Imports System.Globalization
 
 ''' <summary>
 ''' Keeps proxy birth dates in a cached dataset and in dbo.EbtProxyData, keyed by StateWicID and
@@ -101,16 +102,16 @@ Public Class EBTProxy
             sql.Append(vbTab & "values('{StateWicID}','{ProxySeqNumber}',CONVERT(datetime,'{DOB}'),'','{UserID}',GETDATE(),'{UserID}',GETDATE(),'{householdId}') " & vbCrLf)
             sql.Replace("{StateWicID}", Replace(stateWicID, "'", "''"))
             sql.Replace("{ProxySeqNumber}", Replace(proxySeqNumber, "'", "''"))
-            ' The date goes in as a short date in the current culture and the time part is
-            ' dropped. For example, 7 March 1985 10:30 under en-US becomes '3/7/1985'. SQL Server
-            ' must read that in its own date format.
-            sql.Replace("{DOB}", dob.ToShortDateString)
+            ' The date goes in as yyyyMMdd, independent of culture, and the time part is
+            ' dropped. For example, 7 March 1985 10:30 becomes '19850307', which SQL Server
+            ' reads the same under any date format.
+            sql.Replace("{DOB}", dob.ToString("yyyyMMdd", CultureInfo.InvariantCulture))
             sql.Replace("{UserID}", Replace(currentUser, "'", "''"))
             sql.Replace("{householdId}", Replace(householdId, "'", "''"))
 
             DBHelper.ExecuteNonQuery(sql.ToString())
 
-        Catch ex As Exception
+        Finally
             If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                 DBHelper.DatabaseConnection.Close()
             End If
