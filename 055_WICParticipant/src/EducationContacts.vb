@@ -59,8 +59,8 @@ Public Class EducationContacts
     End Function
 
     ''' <summary>
-    ''' This sorts the collection in place as a side effect. It returns the first match in ascending
-    ''' ContactDate order, which is the earliest contact with that CertStartDate, or Nothing when
+    ''' This sorts the collection in place as a side effect. It returns the last match in ascending
+    ''' ContactDate order, which is the most recent contact with that CertStartDate, or Nothing when
     ''' there is none.
     ''' </summary>
     Public Function GetRecentEducationContactForCertification(ByVal certStartDate As DateTime) As EducationContact
@@ -68,7 +68,8 @@ Public Class EducationContacts
         If Me.Count > 0 Then
             Me.Sort("ContactDate", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
 
-            For Each educationContact As EducationContact In Me
+            For i As Integer = Me.Count - 1 To 0 Step -1
+                Dim educationContact As EducationContact = Me(i)
                 If certStartDate = educationContact.CertStartDate Then
                     Return educationContact
                 End If
