@@ -90,10 +90,11 @@ Public Class ImmunizationDoseItems
         Try
             myFilteredItems = FilterBySeriesId(vaccine.SeriesId)
             For Each myObject In myFilteredItems
-                ' And does not short-circuit, so CInt runs on VaccineDose for every dose in the
-                ' series, including doses of other vaccines.
-                If CInt(myObject.VaccineDose) > maxVaccineDose And _
-                        myObject.VaccineId = vaccine.VaccineId Then
+                ' CInt runs on VaccineDose only for doses of this vaccine whose dose number is
+                ' numeric.
+                If myObject.VaccineId = vaccine.VaccineId AndAlso _
+                        IsNumeric(myObject.VaccineDose) AndAlso _
+                        CInt(myObject.VaccineDose) > maxVaccineDose Then
                     maxVaccineDose = CInt(myObject.VaccineDose)
                 End If
             Next
