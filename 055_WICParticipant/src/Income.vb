@@ -178,13 +178,12 @@ Public Class IncomeItem
 
             Dim am As Integer = BusinessRules.GetIncomeViewFrequency()
             If am = MonthlyMaximum Then
-                ' FrequencyCode is compared as a number here, so it must hold numeric text
-                ' whenever this is read. The empty string set in InitObject cannot be
-                ' converted.
-                If FrequencyCode = 1 Or FrequencyCode = 0 Then
+                ' FrequencyCode is compared as text here, as in MaximumDuration. The empty
+                ' string set in InitObject matches no code and falls back to Duration.
+                If FrequencyCode = "1" Or FrequencyCode = "0" Then
                     mAccurateDuration = 52.0 / 12.0
                     Return Math.Round(mAccurateDuration, 2)
-                ElseIf FrequencyCode = 3 Then
+                ElseIf FrequencyCode = "3" Then
                     mAccurateDuration = 2.17
                     Return mAccurateDuration
                 Else
@@ -193,10 +192,10 @@ Public Class IncomeItem
             ElseIf am = 1 Then
                 Return Duration
             ElseIf am = WeeklyMaximum Then
-                If FrequencyCode = 1 Or FrequencyCode = 0 Then
+                If FrequencyCode = "1" Or FrequencyCode = "0" Then
                     mAccurateDuration = 1.0
                     Return Math.Round(mAccurateDuration, 2)
-                ElseIf FrequencyCode = 3 Then
+                ElseIf FrequencyCode = "3" Then
                     mAccurateDuration = 26.0 / 52.0
                     Return mAccurateDuration
                 Else
