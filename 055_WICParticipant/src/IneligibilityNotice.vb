@@ -338,6 +338,7 @@ Public Class IneligibilityNotice
         mAgencyAddress = ""
         mAgencyCity = ""
         mAgencyZip = ""
+        mAgencyState = ""
         mAgencyTelephone = ""
 
         ' InfoPoint properties
