@@ -202,7 +202,8 @@ Partial Public Class InterviewAgencyPackage
         ' Extract IDs and filter Questions based on that
         '
         If (Not String.IsNullOrEmpty(pQuestionName)) _
-                  AndAlso (lQuestionNames IsNot Nothing) Then
+                  AndAlso (lQuestionNames IsNot Nothing) _
+                  AndAlso (lQuestions IsNot Nothing) Then
             ' An empty match result means no question can qualify, so all questions are cleared.
             ' When the lookup table itself is Nothing or empty, lQuestionNames stays Nothing and
             ' the name criterion is not applied at all.
@@ -232,7 +233,8 @@ Partial Public Class InterviewAgencyPackage
         ' Extract IDs and filter Questions based on that
         '
         If (Not String.IsNullOrEmpty(pQuestionText)) _
-                  AndAlso (lQuestionTexts IsNot Nothing) Then
+                  AndAlso (lQuestionTexts IsNot Nothing) _
+                  AndAlso (lQuestions IsNot Nothing) Then
             ' This works the same as the name search. No matching text clears all questions, but a
             ' missing or empty text table skips the filter.
             If (lQuestionTexts.Count > 0) Then
@@ -310,7 +312,8 @@ Partial Public Class InterviewAgencyPackage
         ' Extract IDs and filter Answers based on that
         '
         If (Not String.IsNullOrEmpty(pAnswerText)) _
-                          AndAlso (lAnswerTexts IsNot Nothing) Then
+                          AndAlso (lAnswerTexts IsNot Nothing) _
+                          AndAlso (lAnswers IsNot Nothing) Then
             ' This is matched against the answer text table and applied to InterviewTextID. No
             ' match clears every answer.
             If (lAnswerTexts.Count > 0) Then
