@@ -425,8 +425,8 @@ Partial Public Class InterviewAgencyPackage
         End If
 
         ' Concatenating with String.Empty makes Nothing and "" compare equal.
-        If String.Empty & Me.Question.QuestionType <> String.Empty & QuestionType OrElse
-           String.Empty & Me.Question.AnswerType <> String.Empty & AnswerType Then
+        If String.Empty & Question.QuestionType <> String.Empty & QuestionType OrElse
+           String.Empty & Question.AnswerType <> String.Empty & AnswerType Then
 
             Dim ExpectedAnswerCount As Integer = 0
 
