@@ -59,7 +59,6 @@ Public Class CertificationNoticeListItemMapping
 			.Add(New FieldMapping("ServiceSiteName", "SERVICESITENAME", False, "String", DataType.VarChar, 50))
 			.Add(New FieldMapping("Telephone", "TELEPHONE", False, "String", DataType.Chars, 10))
 			.Add(New FieldMapping("WeightOunces", "WEIGHTOUNCES", False, "Int32", DataType.Int, 0, FieldMapping.FieldTypeEnum.Standard))
-			.Add(New FieldMapping("WeightOunces", "WEIGHTOUNCES", False, "Int32", DataType.Int, 0, FieldMapping.FieldTypeEnum.Standard))
 			' Weight is split into pounds and ounces. For example, 7 pounds 8 ounces is 7 × 16 + 8
 			' = 120 ounces.
 			.Add(New FieldMapping("WeightPounds", "WEIGHTPOUNDS", False, "Int32", DataType.Int, 0, FieldMapping.FieldTypeEnum.Standard))
