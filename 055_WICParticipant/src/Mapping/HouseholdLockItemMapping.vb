@@ -28,7 +28,7 @@ Namespace Mapping
             ' MachineId allows 100 characters, far more than the user ID columns.
             fieldMappings.Add(New FieldMapping("MachineId", "MachineId", False, "String", DataType.String, 100))
             fieldMappings.Add(New FieldMapping("LockedDate", "LockedDttm", False, "Date", DataType.DateTime, 0, FieldMapping.FieldTypeEnum.ModifyDate))
-            fieldMappings.Add(New FieldMapping("UnlockedDate", "Unlockedttm", False, "Date", DataType.DateTime, 0, FieldMapping.FieldTypeEnum.ModifyDate))
+            fieldMappings.Add(New FieldMapping("UnlockedDate", "UnlockedDttm", False, "Date", DataType.DateTime, 0, FieldMapping.FieldTypeEnum.ModifyDate))
             fieldMappings.Add(New FieldMapping("BenefitsIssuedDate", "BenefitsIssuedDttm", False, "Date", DataType.DateTime, 0, FieldMapping.FieldTypeEnum.ModifyDate))
             ' The audit column names here are mixed case, while the other tables use upper case.
             ' The property names are the same.
