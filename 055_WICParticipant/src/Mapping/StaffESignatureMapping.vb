@@ -23,7 +23,7 @@ Public Class StaffESignatureMapping
             .Add(New FieldMapping("CreateUserID", "CREATEDUSERID", False, "String", DataType.String, 20, FieldMapping.FieldTypeEnum.CreateUser))
             .Add(New FieldMapping("CreateDate", "CREATEDDTTM", False, "Date", DataType.Date, 0, FieldMapping.FieldTypeEnum.CreateDttm))
             .Add(New FieldMapping("ModifyUserID", "MODIFYUSERID", False, "String", DataType.String, 20, FieldMapping.FieldTypeEnum.ModifyUser))
-            .Add(New FieldMapping("ModifyDate", "MODIFYDTTM", False, "Date", DataType.Date, 0, FieldMapping.FieldTypeEnum.CreateDttm))
+            .Add(New FieldMapping("ModifyDate", "MODIFYDTTM", False, "Date", DataType.Date, 0, FieldMapping.FieldTypeEnum.ModifyDttm))
 
         End With
 
