@@ -49,9 +49,6 @@ Namespace Mapping
 				.Add(New FieldMapping("MotherFirstName", "MOTHERFIRSTNAME", False, "String", DataType.String, 20))
 				.Add(New FieldMapping("MotherMiddleInitial", "MOTHERMIDDLEINITIAL", False, "String", DataType.String, 1))
 				.Add(New FieldMapping("MotherLastName", "MOTHERLASTNAME", False, "String", DataType.String, 25))
-				.Add(New FieldMapping("AuthRepLastName", "AUTHREPLASTNAME", False, "String", DataType.String, 25))
-				.Add(New FieldMapping("AuthRepFirstName", "AUTHREPFIRSTNAME", False, "String", DataType.String, 25))
-				.Add(New FieldMapping("AuthRepMiddleInitial", "AUTHREPMIDDLEINITIAL", False, "String", DataType.String, 20))
 				.Add(New FieldMapping("Address", "ADDRESS", False, "String", DataType.String, 50))
 				' ExternalID carries True in the third argument, as do StateWicId and the AuthRep
 				' entries that follow.
