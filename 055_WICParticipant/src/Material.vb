@@ -69,10 +69,12 @@ Public Class Material
         ' place for every later user of the same view.
         Dim dv As DataView = mMaterialDS.MATERIAL.DefaultView
 
-        ' An empty Filter keeps whatever RowFilter the shared view already had. Only the sort
+        ' An empty Filter clears the RowFilter the shared view already had, and the sort
         ' is cleared when no Sort is given.
         If (Filter.Length > 0) Then
             dv.RowFilter = Filter
+        Else
+            dv.RowFilter = ""
         End If
         If (Sort.Length > 0) Then
             dv.Sort = Sort
@@ -222,8 +224,6 @@ Public Class Material
         mat.WICSTATUS = WicStatusID
         mat.NAME = Name
         mat.ACTIVE = Active
-        mat.CREATEUSERID = User
-        mat.CREATEDTTM = Now
         mat.MODIFYUSERID = User
         mat.MODIFYDTTM = Now
     End Sub
