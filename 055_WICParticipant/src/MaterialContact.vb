@@ -2,6 +2,7 @@ Imports DRALENIA.BPDS
 Imports DRALENIA.BPDS.DataAccess
 Imports DRALENIA.BPDS.DataAccess.Factories
 Imports WIC.Common
+Imports System.Globalization
 
 ''' <summary>
 ''' Manager over a dsMaterialContact data set. Its views act on the MATERIALCONTACT table or on
@@ -88,7 +89,7 @@ Public Class MaterialContact
             ' MATERIALDATE at midnight covers that whole calendar day, while 10:00 reaches up
             ' to 10:00 the next day.
             filter = .STATEWICIDColumn.ColumnName + " = '" & STATEWICID
-            filter += "' AND " & .MATERIALDATEColumn.ColumnName + " >= '" & MATERIALDATE.ToString & "' AND " & .MATERIALDATEColumn.ColumnName + " < '" & MATERIALDATE.AddDays(1).ToString & "'"
+            filter += "' AND " & .MATERIALDATEColumn.ColumnName + " >= #" & MATERIALDATE.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "# AND " & .MATERIALDATEColumn.ColumnName + " < #" & MATERIALDATE.AddDays(1).ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "#"
         End With
 
         Dim dv As DataView = DATA.DefaultView
@@ -108,7 +109,7 @@ Public Class MaterialContact
         Dim filter As String = String.Empty
         With mMaterialContactDS.MATERIALCONTACT
             ' Same 24-hour window as above, but across all participants.
-            filter = .MATERIALDATEColumn.ColumnName + " >= '" & MATERIALDATE.ToString & "' AND " & .MATERIALDATEColumn.ColumnName + " < '" & MATERIALDATE.AddDays(1).ToString & "'"
+            filter = .MATERIALDATEColumn.ColumnName + " >= #" & MATERIALDATE.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "# AND " & .MATERIALDATEColumn.ColumnName + " < #" & MATERIALDATE.AddDays(1).ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "#"
         End With
 
         Dim dv As DataView = DATA.DefaultView
