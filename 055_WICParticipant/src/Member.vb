@@ -1158,7 +1158,7 @@ Public Class Member
                 End If
 
                 'UC-011/016 CR-16200
-                If Me.DateOfBirth.ToString <> "" Then
+                If Me.DateOfBirth <> Nothing Then
                     ' This check and the SSN check below are the only ones skipped while deleting
                     ' an incomplete certification. The required-field checks above still apply.
                     If mDeletingIncompleteCert = False Then  'CR UC037
