@@ -388,6 +388,7 @@ Imports WIC.LocalCache
           Next intPathIndex
           If blnRemoved Then
             ContactItems.RemoveAt(intContactItemIndex)
+            RemovedItems.Add(contactItem)
             If Not lstDeletedContactItemIDs.Contains(contactItem.NutritionAssessmentContactItemID) Then lstDeletedContactItemIDs.Add(contactItem.NutritionAssessmentContactItemID)
           End If
         End If
