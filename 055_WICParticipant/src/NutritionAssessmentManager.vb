@@ -499,8 +499,8 @@ Public Class NutritionAssessmentManager
                     command.Parameters.Add("@pContactItemCommentColumnDeclaration", SqlDbType.VarChar).Value = DBUtil.GetXmlColumnTypes(GetType(InterviewComment), Nothing, "", "")
 
                     command.Parameters.Add("@pContactItemShortAnswerRowPattern", SqlDbType.VarChar).Value = sPrefix & XmlNodes.CommentItemShortAnswer
-                    command.Parameters.Add("@pContactItemShortAnswerColumnPattern", SqlDbType.VarChar).Value = DBUtil.GetXmlColumnList(GetType(InterviewComment), Nothing, "", "")
-                    command.Parameters.Add("@pContactItemShortAnswerColumnDeclaration", SqlDbType.VarChar).Value = DBUtil.GetXmlColumnTypes(GetType(InterviewComment), Nothing, "", "")
+                    command.Parameters.Add("@pContactItemShortAnswerColumnPattern", SqlDbType.VarChar).Value = DBUtil.GetXmlColumnList(GetType(InterviewShortAnswer), Nothing, "", "")
+                    command.Parameters.Add("@pContactItemShortAnswerColumnDeclaration", SqlDbType.VarChar).Value = DBUtil.GetXmlColumnTypes(GetType(InterviewShortAnswer), Nothing, "", "")
 
                     ' Same transaction rule as the other writes: join the caller's transaction
                     ' without committing, or open, run and commit one here.
