@@ -83,17 +83,17 @@ Public Class OfflineParticipantManager
 
 	Public Sub CompileListOfChangedParticipantsWhileOffline(ByRef GivenDbHelper As SQLServerHelper, ByVal CheckOutDate As Date)
 		' Selects members modified after CheckOutDate that already have an ExternalID. ExternalID
-		' is still selected as '', so the ExternalID property reads blank for these rows.
+		' is selected as stored, so the ExternalID property reads the current value for these rows.
 		Dim sSQL As String = "Select StateWicID, LastName, FirstName, " & _
 													"coalesce(MiddleInitial, '') as MiddleInitial, " & _
 													"DateOfBirth, Gender, " & _
 													"coalesce(RaceEthnicity, '') as RaceEthnicity, " & _
 													"Language1, " & _
 													"coalesce(SSN, '') as SSN, " & _
-													"'' as ExternalID " & _
+													"ExternalID " & _
 												"from member join Household " & _
 														"on member.HouseholdID = Household.HouseholdID " & _
-												"where member.ModifyDtTm > '" & CheckOutDate.ToString & "' and not ExternalID is null"
+												"where member.ModifyDtTm > '" & CheckOutDate.ToString("yyyy-MM-dd'T'HH:mm:ss.fff", System.Globalization.CultureInfo.InvariantCulture) & "' and not ExternalID is null"
 		Dim dsData As DataSet = GivenDbHelper.ExecuteDataSet(sSQL)
 		If Not dsData Is Nothing Then
 			dtParticipants = dsData.Tables(0)
