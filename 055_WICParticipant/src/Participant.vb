@@ -570,7 +570,7 @@ Public Class Participant
             .EducationContacts.Revert()
             .DietIntakes.Revert()
             .DietRecommendations.Revert()
-            .mReferralContacts.Revert()
+            If Not .mReferralContacts Is Nothing Then .mReferralContacts.Revert()
             .ImmunizationDoseItems.Revert()
             .Certifications.Revert()
             .CertRiskFactorListItems.Revert()
@@ -1276,8 +1276,10 @@ Public Class Participant
             ' The intersection holds existing factors that the new references match, and the
             ' complement holds the existing factors they do not match. Both are taken from the
             ' untrimmed copy, before newRFR loses its already-assigned codes below.
-            RFIntersection = CType(CertificationRiskFactors.GetIntersection(newRFR), RiskFactors)
-            RFComplement = CType(CertificationRiskFactors.GetComplement(newRFR), RiskFactors)
+            If Not CertificationRiskFactors Is Nothing Then
+                RFIntersection = CType(CertificationRiskFactors.GetIntersection(newRFR), RiskFactors)
+                RFComplement = CType(CertificationRiskFactors.GetComplement(newRFR), RiskFactors)
+            End If
 
             'Intersection & existing risk factors
             If Not RFIntersection Is Nothing AndAlso RFIntersection.Count > 0 Then
