@@ -313,8 +313,8 @@ Partial Public Class ParticipantManager
 
             filters.Add(New Filter("WicStatusCode", OperatorType.Equal, wicStatusCode), ComparerType.And)
             filters.Add(New Filter("AgeMethodCode", OperatorType.Equal, ageMethodCode), ComparerType.And)
-            filters.Add(New Filter("MinAge", OperatorType.GreaterThanEq, age), ComparerType.And)
-            filters.Add(New Filter("MaxAge", OperatorType.LessThan, age), ComparerType.And)
+            filters.Add(New Filter("MinAge", OperatorType.LessThanOrEqualTo, age), ComparerType.And)
+            filters.Add(New Filter("MaxAge", OperatorType.GreaterThan, age), ComparerType.And)
 
             DBHelper.Search(DietIntakeAgeCategoryMapping.GetMappings(), categories, filters)
 
