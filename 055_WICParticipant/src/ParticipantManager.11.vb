@@ -467,8 +467,10 @@ Partial Public Class ParticipantManager
 
 
             ' Each appended assignment ends in " , ", so cutting the last two characters drops
-            ' only the final comma and space. This relies on at least one field differing from the
-            ' common value.
+            ' only the final comma and space. When no field differs from the common value,
+            ' nothing is updated.
+            If c_Sql = "Update Member Set " Then Return True
+
             c_Sql = c_Sql.Substring(0, c_Sql.Length - 2) & " Where StateWicID = '" & EscapeSqlText(UpdateData.StateWicID) & "'"
 
             DBHelper.ExecuteNonQuery(c_Sql)
