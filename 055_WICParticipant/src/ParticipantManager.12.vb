@@ -578,12 +578,12 @@ Partial Public Class ParticipantManager
                 sqlComm.Parameters.AddWithValue("@agencyId", If(householdIdChange.AgencyId, String.Empty))
                 sqlComm.Parameters.AddWithValue("@serviceSiteId", If(clinicId, String.Empty))
                 sqlComm.Transaction = DBHelper.Transaction
-                ebtSetting = CStr(DBUtil.ExecuteScalar(sqlComm, DBHelper.DatabaseConnection))
+                ebtSetting = Convert.ToString(DBUtil.ExecuteScalar(sqlComm, DBHelper.DatabaseConnection))
             End Using
             ' The EBT interface entry is queued only when the member's service site has the EBT
             ' setting "Y", in either case. Any failure in this lookup rolls back the whole
             ' household change.
-            If ebtSetting.ToUpper() = "Y" Then
+            If String.Equals(ebtSetting, "Y", StringComparison.OrdinalIgnoreCase) Then
 
                 'save new entry to GsChangeHouseholdId for whitebus interface
                 With gsChangeHouseHoldId
