@@ -205,15 +205,17 @@ Partial Public Class ParticipantManager : Inherits Wic.Common.BusinessManagerBas
             'if clinics are passed in as a string, parse it to an array to include in the array.
             clnIds = clinicIds.Split(",")
             participantFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("AgencyId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, CObj(agencyId)), DRALENIA.BPDS.DataAccess.ComparerType.And)
-            ' The first clinic is joined with And and each later clinic with Or. Example: "1,2"
-            ' gives AgencyId = a And ClinicId = 1 Or ClinicId = 2.
+            ' The clinic tests are joined with Or in their own group, which joins the agency and
+            ' date conditions as one And term. Example: "1,2" gives AgencyId = a And (ClinicId = 1 Or ClinicId = 2).
+            Dim clinicFilters As New DRALENIA.BPDS.DataAccess.Filters
             For clnCount As Integer = 0 To clnIds.Length - 1
                 If clnCount = 0 Then
-                    participantFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("ClinicId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, CObj(clnIds(clnCount).ToString)), DRALENIA.BPDS.DataAccess.ComparerType.And)
+                    clinicFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("ClinicId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, CObj(clnIds(clnCount).ToString)), DRALENIA.BPDS.DataAccess.ComparerType.And)
                 Else
-                    participantFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("ClinicId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, CObj(clnIds(clnCount).ToString)), DRALENIA.BPDS.DataAccess.ComparerType.Or)
+                    clinicFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("ClinicId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, CObj(clnIds(clnCount).ToString)), DRALENIA.BPDS.DataAccess.ComparerType.Or)
                 End If
             Next
+            participantFilters.Add(clinicFilters, DRALENIA.BPDS.DataAccess.ComparerType.And)
             ' Both date bounds are inclusive.
             participantFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("ReferralDate", DRALENIA.BPDS.DataAccess.OperatorType.GreaterThanEqualTo, CObj(startDate)), DRALENIA.BPDS.DataAccess.ComparerType.And)
             participantFilters.Add(New DRALENIA.BPDS.DataAccess.Filter("ReferralDate", DRALENIA.BPDS.DataAccess.OperatorType.LessThanEqualTo, CObj(endDate)), DRALENIA.BPDS.DataAccess.ComparerType.And)
