@@ -513,11 +513,11 @@ Partial Public Class ParticipantManager
             indexOfDuplicate = ex.ToString.IndexOf("PK_INCOMEELIGIBILITYAMOUNT")
             Dim resourceManager As New ResourceManager
 
-            ' When the message contains the DuplicateKey text, the failure is recorded as a
+            ' When the exception text contains the primary-key name, the failure is recorded as a
             ' broken rule on the item and the item is returned instead of throwing. Callers
-            ' must check BrokenRules to notice that the save failed. Only the top-level
-            ' message is checked here, not inner exceptions.
-            If ex.Message.IndexOf(DuplicateKey) > -1 Then
+            ' must check BrokenRules to notice that the save failed. The full exception
+            ' text, including inner exceptions, is checked here.
+            If indexOfDuplicate > -1 Then
 
                 ' The text comes from resource 10375, with "{Control Label}" replaced by the
                 ' label shown here.
