@@ -508,6 +508,7 @@ Partial Public Class ParticipantManager
         Dim clinicProgramLocation As ClinicProgramLocation = New ClinicProgramLocation
         Dim agencyProgramLocation As AgencyProgramLocation = New AgencyProgramLocation
         Dim cmd As SqlClient.SqlCommand = Nothing
+        Dim callerTrans As Boolean = DBHelper.inTransaction
 
         Try
             cmd = New SqlClient.SqlCommand("dbo.uspEditProgram")
@@ -522,7 +523,7 @@ Partial Public Class ParticipantManager
                 filters.Add(New Filter("AgencyProgramId", OperatorType.Equals, referralItem.AgencyProgramId))
                 Dim referralItems As New ReferralItems()
                 DBHelper.Search(ReferralItemMapping.GetMappings, referralItems, filters)
-                If referralItems IsNot Nothing Then
+                If referralItems.Count > 0 Then
                     cmd.Parameters.Add("@ClinicPrograms", SqlDbType.Bit).Value = 1
                 Else
                     cmd.Parameters.Add("@ClinicPrograms", SqlDbType.Bit).Value = 0
@@ -542,15 +543,21 @@ Partial Public Class ParticipantManager
                 cmd.Transaction = DBHelper.BeginTrans()
                 DBUtil.ExecuteNonQuery(cmd, DBHelper.DatabaseConnection)
             End If
-            DBHelper.CommitTrans()
+            If Not callerTrans Then
+                DBHelper.CommitTrans()
+            End If
 
         Catch ex As Exception
-            DBUtil.Rollback(DBHelper)
+            If Not callerTrans Then
+                DBUtil.Rollback(DBHelper)
+            End If
             Throw
         Finally
             ' Closing and disposing are done here so they also happen when the procedure
             ' fails.
-            DBUtil.Close(DBHelper)
+            If Not callerTrans Then
+                DBUtil.Close(DBHelper)
+            End If
             If cmd IsNot Nothing Then
                 cmd.Dispose()
             End If
