@@ -327,6 +327,8 @@ Partial Public Class ParticipantManager
                 Dim sql As String = "update member set fixedlocationid = null ,modifyuserid = '" & DBHelper.User & "', modifydttm = '" & Now & "' where fixedlocationid = " & fixedLocationListItem.FixedLocationId
                 DBHelper.ExecuteNonQuery(sql)
                 DBHelper.Delete(fixedLocationListItem)
+            Else
+                Throw
             End If
         Catch ex As Exception
             DBHelper.RollbackTrans()
