@@ -247,6 +247,7 @@ Partial Public Class ParticipantManager
 
         Try
             For Each onSiteListItem In onsiteListItems
+                Try
                 ' The method and type codes passed here must stay equal to those set on new
                 ' contacts below. Otherwise this lookup would not see the contacts this method
                 ' creates, and the one-per-day rule would lapse.
@@ -323,6 +324,16 @@ Partial Public Class ParticipantManager
                     educationContact = Nothing
 
                 End If
+                Catch ex As Exception
+                    message = New System.Text.StringBuilder()
+                    message.Append("Group class for ")
+                    message.Append(onSiteListItem.StateWicId)
+                    message.Append(" not credited.- Unexpected error encountered")
+                    message.Append(" while crediting group class")
+                    logItem = New WIC.Common.LogItem()
+                    logItem.EventText = message.ToString()
+                    log.Add(logItem)
+                End Try
             Next
         Catch ex As Exception
             message = New System.Text.StringBuilder()
