@@ -108,8 +108,8 @@ Partial Public Class ParticipantManager
 
         ' This stays an empty table when the procedure returns anything other than exactly one
         ' result set. It becomes Nothing when the connection check fails or an error is rethrown.
-        ' This method never closes the USDA connection or clears the helper, so the next call
-        ' reuses both.
+        ' The USDA connection is closed and the helper cleared when this method ends, so the
+        ' next call builds a fresh helper from its own arguments.
         Dim table As New DataTable
 
         ' check for connectivity to USDA database
@@ -177,6 +177,13 @@ Partial Public Class ParticipantManager
             ' something went wrong, clear the result and rethrow
             table = Nothing
             Throw
+
+        Finally
+
+            If mUSDADbHelper IsNot Nothing AndAlso mUSDADbHelper.DatabaseConnection.State = ConnectionState.Open Then
+                mUSDADbHelper.DatabaseConnection.Close()
+            End If
+            mUSDADbHelper = Nothing
 
         End Try
 
