@@ -171,7 +171,7 @@ Partial Public Class ParticipantManager
 
     ''' <summary>
     ''' For each household member other than StateWicId, ends benefits when the caller passes
-    ''' IsTerminated, today's date and reason 8, and the member's first income contact shows no
+    ''' IsTerminated, today's date and reason 8, and the member's latest income contact shows no
     ''' adjunctive eligibility. Members without certifications, without income contacts or with
     ''' any adjunctive flag are left unchanged.
     ''' </summary>
@@ -197,10 +197,10 @@ Partial Public Class ParticipantManager
 
                     memberCertifications = GetCertifications(listItem.StateWicId)
                     If memberCertifications IsNot Nothing AndAlso memberCertifications.Count > 0 Then
-                        ' Item(0) is the first certification after sorting by CertificationId,
+                        ' The last item is the latest certification after sorting by CertificationId,
                         ' and it is the only certification this method changes.
                         memberCertifications.Sort("CertificationId")
-                        latestCertification = memberCertifications.Item(0)
+                        latestCertification = memberCertifications.Item(memberCertifications.Count - 1)
                         bRet = True
                     Else
                         bRet = False
@@ -218,8 +218,8 @@ Partial Public Class ParticipantManager
                                 Dim memberIncomeContacts As IncomeContacts = GetIncomeContacts(householdMember.StateWicId)
                                 If memberIncomeContacts IsNot Nothing AndAlso memberIncomeContacts.Count > 0 Then
                                     memberIncomeContacts.Sort("ScreenDate")
-                                    Dim latestIncomeContact As IncomeContact = memberIncomeContacts.Item(0)
-                                    ' Any one of these flags on the first contact after
+                                    Dim latestIncomeContact As IncomeContact = memberIncomeContacts.Item(memberIncomeContacts.Count - 1)
+                                    ' Any one of these flags on the last contact after
                                     ' sorting by ScreenDate keeps the member on benefits.
                                     If (latestIncomeContact.IsOnMedicaid = True Or latestIncomeContact.IsTanfParticipant = True Or latestIncomeContact.IsPendingProof = True Or latestIncomeContact.IsFdpirParticipant = True Or latestIncomeContact.HasOtherAdjunctiveEligibility = True) Then
                                         bRet = False
@@ -341,7 +341,9 @@ Partial Public Class ParticipantManager
         Catch ex As Exception
             Throw
         Finally
-            DBHelper.DatabaseConnection.Close()
+            If DBHelper.inTransaction = False AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
         End Try
     End Sub
 
