@@ -603,10 +603,10 @@ Partial Public Class ParticipantManager
                 ' If the participant does not have a child record associated with it or the child record does not
                 ' have AmountBreastfeedingCode set, then not enough information is available to determine the BF amount
                 ' so it is assumed to be None.
-                If ForParticipant.Child Is Nothing Then
+                If ForParticipant.Child Is Nothing OrElse String.IsNullOrEmpty(ForParticipant.Child.AmountBreastfeedingCode) Then
                     Return ("4")
                 Else
-                    ' The child's code is returned as stored, with no fallback to "4".
+                    ' The child's code is returned as stored.
                     Return (ForParticipant.Child.AmountBreastfeedingCode)
                 End If
 
@@ -763,8 +763,8 @@ Partial Public Class ParticipantManager
             ' gives 14, and text with no leading number gives 0, which is then used as the age.
             val = CInt(Conversion.Val(WIC.Common.Utilities.DescriptiveValueOfAge(dateOfBirth, wicStatusCode, Date.Today, False, False, False)))
             ageCategoryFilters.Add(New Filter("WicStatusCode", OperatorType.Equal, wicStatusCode), ComparerType.And)
-            ageCategoryFilters.Add(New Filter("MinAge", OperatorType.GreaterThanOrEqualTo, val), ComparerType.And)
-            ageCategoryFilters.Add(New Filter("MaxAge", OperatorType.LessThanOrEqualTo, val), ComparerType.And)
+            ageCategoryFilters.Add(New Filter("MinAge", OperatorType.LessThanOrEqualTo, val), ComparerType.And)
+            ageCategoryFilters.Add(New Filter("MaxAge", OperatorType.GreaterThanOrEqualTo, val), ComparerType.And)
 
             DBHelper.Search(WIC.Common.Mapping.AgeCategoryMapping.GetMappings(), _
                             ageCategory, _
