@@ -825,7 +825,7 @@ Partial Public Class ParticipantManager
 
             Dim mother As New Participant
 
-            If currentParticipant.Child.MotherStateWicId <> "" Then
+            If currentParticipant.Child IsNot Nothing AndAlso currentParticipant.Child.MotherStateWicId <> "" Then
 
                 mother = GetParticipant(currentParticipant.Child.MotherStateWicId)
 
@@ -858,7 +858,7 @@ Partial Public Class ParticipantManager
 
             Dim mother As New Participant
 
-            If currentParticipant.Child.MotherStateWicId <> "" Then
+            If currentParticipant.Child IsNot Nothing AndAlso currentParticipant.Child.MotherStateWicId <> "" Then
 
                 mother = GetParticipant(currentParticipant.Child.MotherStateWicId)
 
