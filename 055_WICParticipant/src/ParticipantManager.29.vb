@@ -308,13 +308,12 @@ Partial Public Class ParticipantManager
                 ' non-numeric weight, so the whole current weight then counts as gain.
                 Dim weightGainOnDate1 As Double = (participant.AnthropContacts.GetRecentAnthropcontact.WeightPounds * OnePoundInOunces) + participant.AnthropContacts.GetRecentAnthropcontact.WeightOunces - Val(participant.Pregnancy.PrePregnancyWeight) * OnePoundInOunces
                 If participant.Pregnancy.LmpStartDate <> Date.MinValue Then
-                    weeksPregnantAtRecentContact = WicCommon.Utilities.MonthDiff(participant.Pregnancy.LmpStartDate, participant.AnthropContacts.GetRecentAnthropcontact.MeasurementDate)
+                    weeksPregnantAtRecentContact = DateDiff(DateInterval.Day, participant.Pregnancy.LmpStartDate, participant.AnthropContacts.GetRecentAnthropcontact.MeasurementDate) \ 7
                 End If
-                ' The gain is in ounces and the divisor comes from MonthDiff, so the cutoff is
-                ' 32 * 42 = 1344 per MonthDiff unit. If MonthDiff returns 0, any positive gain
-                ' divides to +Infinity and passes, a zero gain gives NaN and fails, and a loss
-                ' gives -Infinity.
-                If CSng(weightGainOnDate1 / weeksPregnantAtRecentContact) > 32 * 42 Then
+                ' The gain is in ounces and the divisor is in completed weeks, so the cutoff is
+                ' 32 * 42 = 1344 per week. A contact less than one week after LMP gives 0
+                ' weeks and is not tested.
+                If weeksPregnantAtRecentContact > 0 AndAlso CSng(weightGainOnDate1 / weeksPregnantAtRecentContact) > 32 * 42 Then
                     hasRiskFactor = True
                 End If
             End If
@@ -418,9 +417,8 @@ Partial Public Class ParticipantManager
                 End If
             End If
 
-            ' Pregnancy is tested on the certification status and postpartum on the member
-            ' status, and the two can differ. Assigning the Double to an Int32 rounds it, and
-            ' non-numeric text throws.
+            ' Pregnancy and postpartum are both tested on the certification status. Assigning
+            ' the Double to an Int32 rounds it, and non-numeric text throws.
             If participant.Certification.WicStatusCode = WicCommon.Enums.WicStatusCode.Pregnant Then
                 If PregnancyAvailable(participant) Then
                     If participant.Pregnancy.CurrentCigarettesPerDay.Length > 0 Then
@@ -429,7 +427,7 @@ Partial Public Class ParticipantManager
                         smokingAmount = 0
                     End If
                 End If
-            ElseIf participant.Member.WicStatusCode = WicCommon.Enums.WicStatusCode.BreastFeeding Or participant.Member.WicStatusCode = WicCommon.Enums.WicStatusCode.NonBreastFeeding Then
+            ElseIf participant.Certification.WicStatusCode = WicCommon.Enums.WicStatusCode.BreastFeeding Or participant.Certification.WicStatusCode = WicCommon.Enums.WicStatusCode.NonBreastFeeding Then
                 If PostpartumInfoAvailable(participant) Then
                     If participant.Postpartum.CurrentCigarettesPerDay.Length > 0 Then
                         smokingAmount = Convert.ToDouble(participant.Postpartum.CurrentCigarettesPerDay)
@@ -466,7 +464,7 @@ Partial Public Class ParticipantManager
                     pregnancyRiskFactorThresholds = GetRiskFactorThresholds(CInt(RiskFactorCode201), participant, "H")
                     If Not pregnancyRiskFactorThresholds Is Nothing Then
                         If pregnancyRiskFactorThresholds.Count > 0 Then
-                            If participant.Member.WicStatusCode = WicCommon.Enums.WicStatusCode.BreastFeeding Or participant.Member.WicStatusCode = WicCommon.Enums.WicStatusCode.NonBreastFeeding Or participant.Certification.WicStatusCode = WicCommon.Enums.WicStatusCode.Pregnant Then
+                            If participant.Certification.WicStatusCode = WicCommon.Enums.WicStatusCode.BreastFeeding Or participant.Certification.WicStatusCode = WicCommon.Enums.WicStatusCode.NonBreastFeeding Or participant.Certification.WicStatusCode = WicCommon.Enums.WicStatusCode.Pregnant Then
                                 Dim smokingAmountCategory As Int32 = GetSmokingAmount(smokingAmount)
                                 ' The H list for women holds 24 values: 3 age groups times 4
                                 ' smoking categories times a (Hgb, Hct) pair. The Hgb index is
