@@ -467,7 +467,7 @@ Partial Public Class ParticipantManager
                         If Not lmpStartDate = Nothing Then
                             prevPregnancy.LmpStartDate = lmpStartDate
                         End If
-                        DBHelper.Save(postpartum)
+                        DBHelper.Save(prevPregnancy)
 
                         ' The postpartum is tied to the previous pregnancy when delivery came less
                         ' than 42 days after the expected date, or any time before it. Example:
@@ -489,12 +489,13 @@ Partial Public Class ParticipantManager
                             Dim postPartumInfantColl As New PostPartumInfants
                             Dim filtersPPInfant As New Filters
 
-                            filtersPPInfant.Add(New Filter("PostPartumId", OperatorType.EqualTo, prevPregnancy.PregnancyId), ComparerType.AND_)
+                            filtersPPInfant.Add(New Filter("PostPartumId", OperatorType.EqualTo, certification.PostpartumId), ComparerType.AND_)
                             DBHelper.Search(PostPartumInfantMapping.GetMappings(), postPartumInfantColl, filtersPPInfant)
                             If postPartumInfantColl.Count = 0 Then
                                 'if not create one
                                 Dim postPartumInfant As New PostPartumInfant
                                 With postPartumInfant
+                                    .PostPartumId = certification.PostpartumId
                                     .InfantNumber = 1
                                     If wicStatusCode = Enums.WicStatusCode.NonBreastFeeding Then
                                         .HasEverBeenBreastfed = "U"
@@ -531,14 +532,14 @@ Partial Public Class ParticipantManager
                         If Not lmpStartDate = Nothing Then
                             prevPregnancy.LmpStartDate = lmpStartDate
                         End If
-                        DBHelper.Save(postpartum)
+                        DBHelper.Save(prevPregnancy)
 
                         certification.PregnancyId = prevPregnancy.PregnancyId
 
-                        ' This compares against the delivery date of the postpartum found above,
-                        ' not of postpartum2.
+                        ' This compares against the new delivery date when one is given, else
+                        ' the delivery date of the postpartum found above.
                         If DateDiff(DateInterval.Day, prevPregnancy.ExpectedDeliveryDate, _
-                                    postpartum.ActualDeliveryDate) < 42 Then
+                                    CDate(IIf(actualDeliveryDate = Nothing, postpartum.ActualDeliveryDate, actualDeliveryDate))) < 42 Then
 
                             postpartum2.PregnancyId = prevPregnancy.PregnancyId
 
@@ -679,7 +680,7 @@ Partial Public Class ParticipantManager
                         child.IsCurrentlyBreastfed = True
                         'supplemental feeding started when switched to supplementally breastfed
                         child.BfVerifiedDate = computerDate.ToShortDateString
-                        child.SupplementalFeedingBeganDate = Nothing
+                        child.SupplementalFeedingBeganDate = computerDate.ToShortDateString
                     Case "1"
                         child.HasEverBreastfed = "Y"
                         child.IsCurrentlyBreastfed = True
