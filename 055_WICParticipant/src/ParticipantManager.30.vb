@@ -506,14 +506,14 @@ Partial Public Class ParticipantManager
                         End If
 
 
-                        ' The "H" threshold decides assignment here, and the high-risk flag then
-                        ' follows only the reference setting. Only pregnant participants are
+                        ' The "S" threshold decides assignment here, and the high-risk flag then
+                        ' needs both the reference setting and the "H" threshold. Only pregnant participants are
                         ' evaluated, so breastfeeding and non-breastfeeding participants never get
                         ' this factor from this method.
-                        If Convert.ToDouble(participant.Pregnancy.CurrentDrinksPerWeek) > highThreshold And _
+                        If Convert.ToDouble(participant.Pregnancy.CurrentDrinksPerWeek) > lowThreshold And _
                                                                     participant.Pregnancy.CurrentDrinksPerWeek <> CStr(RefusedToAnswer) And participant.Pregnancy.CurrentDrinksPerWeek <> CStr(UnknownQuantity) Then
                             'Check the reference high risk flag for this risk factor
-                            Dim highRiskReferenceFlag As Boolean = IsRiskFactorReferenceHighRisk(RiskFactorCode372, participant)
+                            Dim highRiskReferenceFlag As Boolean = IsRiskFactorReferenceHighRisk(RiskFactorCode372, participant) And Convert.ToDouble(participant.Pregnancy.CurrentDrinksPerWeek) > highThreshold
 
                             AddRiskFactor(RiskFactorCode372, highRiskReferenceFlag, participant)
                         End If
@@ -1022,7 +1022,7 @@ Partial Public Class ParticipantManager
                 whoStats = who.GetStatistics(ageInMonths, GetGenderType(participant), heightCm, weightKg).AnthropStatistics
 
                 'Mantis 13412 Under weight threshold value should be retrieved from xml
-                If rfThresholds IsNot Nothing AndAlso rfThresholds.Count > 0 AndAlso rfThresholds(1).WHOFieldValue <> "" Then
+                If rfThresholds IsNot Nothing AndAlso rfThresholds.Count > 1 AndAlso rfThresholds(1).WHOFieldValue <> "" Then
                     tmp = CDbl(rfThresholds(1).WHOFieldValue)
                 Else
                     tmp = 5
@@ -1058,7 +1058,7 @@ Partial Public Class ParticipantManager
 
 
                 'Mantis 13412 Under weight threshold value should be retrieved from xml
-                If rfThresholds IsNot Nothing AndAlso rfThresholds.Count > 0 AndAlso rfThresholds(1).FieldValue <> "" Then
+                If rfThresholds IsNot Nothing AndAlso rfThresholds.Count > 1 AndAlso rfThresholds(1).FieldValue <> "" Then
                     tmp = CDbl(rfThresholds(1).FieldValue)
                 Else
                     tmp = 10
