@@ -444,6 +444,8 @@ Partial Public Class ParticipantManager
                 End Select
             Next
 
+            Return True
+
         Catch ex As Exception
             Throw
         Finally
@@ -494,7 +496,7 @@ Partial Public Class ParticipantManager
                 ' Populate residency proof code if residency was verified within the allowed number of days
                 If ResidencyProof <> BusinessRules.GetPendingResidencyProofValue AndAlso _
                     ResidencyProof <> "-1" AndAlso _
-                    DateDiff(DateInterval.Day, householdMembers(1).ResidencyVerifiedDate, DateAndTime.Today) <= BusinessRules.DaysAllowed2CopyResidencyProof Then
+                    DateDiff(DateInterval.Day, householdMembers(0).ResidencyVerifiedDate, DateAndTime.Today) <= BusinessRules.DaysAllowed2CopyResidencyProof Then
                     ' save residency proof to all members
 
                     sqlcmd = New SqlCommand("dbo.uspSaveResidencyProofForHousehold")
