@@ -359,6 +359,7 @@ Partial Public Class ParticipantManager
 
             Using command As New SqlClient.SqlCommand()
                 command.Connection = DBHelper.DatabaseConnection
+                If DBHelper.inTransaction Then command.Transaction = DBHelper.Transaction
 
                 Using myDataAdapter As New System.Data.SqlClient.SqlDataAdapter(command)
                     ' Only rows accepted by CanGetDetails contribute. The numbers are sorted
@@ -490,14 +491,11 @@ Partial Public Class ParticipantManager
         Dim sql As String
         Dim CheckCount As Integer = 0
 
-        ' The cutoff date is inlined as text in the current culture's short date format, and
-        ' SQL Server parses it by the session's date settings, so both must agree on day and
-        ' month order. The test is strictly greater, so checks whose last use date is today
-        ' are not counted as outstanding.
+        ' The cutoff date is passed as a date parameter. The test is strictly greater, so
+        ' checks whose last use date is today are not counted as outstanding.
         sql = "SELECT COUNT(FI.FOODINSTRUMENTID) FROM FOODINSTRUMENTSET FIS " & _
                 "INNER JOIN FOODINSTRUMENT FI ON FIS.FOODINSTRUMENTSETID = FI.FOODINSTRUMENTSETID " & _
-                "WHERE (FIS.STATEWICID = @StateWicId) AND (FI.DELIVERYSYSTEMTYPE = 'C') AND (FI.VOIDEDDATE IS NULL) AND (FIS.LASTUSEDATE > '" & _
-                Today.ToShortDateString() & "')"
+                "WHERE (FIS.STATEWICID = @StateWicId) AND (FI.DELIVERYSYSTEMTYPE = 'C') AND (FI.VOIDEDDATE IS NULL) AND (FIS.LASTUSEDATE > @CutoffDate)"
 
         HasOutstandingChecks = False
         ' There is no Catch, so unlike the Medicaid check a failure here is not passed to
@@ -505,6 +503,7 @@ Partial Public Class ParticipantManager
         Try
             Using dbCommand As New SqlCommand(sql)
                 dbCommand.Parameters.Add("@StateWicId", SqlDbType.VarChar).Value = If(StateWicID, String.Empty)
+                dbCommand.Parameters.Add("@CutoffDate", SqlDbType.DateTime).Value = Today
                 If DBHelper.inTransaction Then dbCommand.Transaction = DBHelper.Transaction
                 CheckCount = DBUtil.ExecuteScalar(dbCommand, DBHelper.DatabaseConnection)
             End Using
