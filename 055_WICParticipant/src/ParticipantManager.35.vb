@@ -80,6 +80,7 @@ Partial Public Class ParticipantManager
             sql.Append("  AND UnlockedDttm IS NULL" & vbCrLf)
 
             DBHelper.ExecuteNonQuery(sql.ToString)
+            Return True
 
         Catch ex As Exception
             Throw ex
