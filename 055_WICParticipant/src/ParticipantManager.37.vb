@@ -69,6 +69,7 @@ Partial Public Class ParticipantManager
         Dim saveWaitingListEligibilityProfileCriteriaSql As String
         Dim profileRowID As Integer
         Dim profileCriteriaDataSet As DataSet = New DataSet
+        Dim ownsTransaction As Boolean = False
 
 
         Try
@@ -90,6 +91,7 @@ Partial Public Class ParticipantManager
                 saveWaitingListEligibilityProfileCommand.Transaction = DBHelper.Transaction
             Else
                 saveWaitingListEligibilityProfileCommand.Transaction = DBHelper.BeginTrans()
+                ownsTransaction = True
             End If
 
             saveWaitingListEligibilityProfileResult = sWIC.ExecuteDataSet(saveWaitingListEligibilityProfileCommand, DBHelper.DatabaseConnection)
@@ -127,14 +129,18 @@ Partial Public Class ParticipantManager
 
             Next
 
-            ' Commits whether the transaction was begun here or was already open on DBHelper.
-            DBHelper.CommitTrans()
+            ' Commits only a transaction begun here; one already open on DBHelper is left to its owner.
+            If ownsTransaction Then
+                DBHelper.CommitTrans()
+            End If
 
         Catch
 
             ' Any failure, in the profile or in any criterion, rolls back every row written so far
-            ' in this transaction.
-            sWIC.Rollback(DBHelper)
+            ' in a transaction begun here; a joined transaction is left to its owner.
+            If ownsTransaction Then
+                sWIC.Rollback(DBHelper)
+            End If
             Throw
 
         Finally
@@ -308,7 +314,7 @@ Partial Public Class ParticipantManager
         qualatiaTransaction = New QUALATIATransaction
 
         qualatiaConnectionInfo.LoadConnectionInfo()
-        prineTixInfo = ebtHouseholdAccount.GetSerializedQUALATIAAccountStatusQueryMessage(householdID, ebtHouseholdAccount.PrimaryIndicator, qualatiaConnectionInfo, clinicId, agencyId)
+        prineTixInfo = ebtHouseholdAccount.GetSerializedQUALATIAAccountStatusQueryMessage(householdID, ebtHouseholdAccount.PrimaryIndicator, qualatiaConnectionInfo, clinicId, agencyId, isComplianceBuy)
         responseMessage = qualatiaTransaction.SendOnlineTransaction(prineTixInfo, "3600", ebtHouseholdAccount.UserID, computerName, qualatiaConnectionInfo.AcctInquirySOAPAction, qualatiaConnectionInfo, householdID)
         ' The inquiry reply loads the account data that the Modify message below is built from.
         qualatiaTransactionOutcome = ebtHouseholdAccount.DeserializeQUALATIAAccountSetupResponse(responseMessage)
