@@ -412,8 +412,8 @@ Partial Public Class ParticipantManager
             End If
 
             If hasHighRiskFlag Then
-                If membertest.IsHighRisk Then
-                    membertest.IsHighRisk = False
+                If Not membertest.IsHighRisk Then
+                    membertest.IsHighRisk = True
 
                     ' Disable the Verification Object
                     DBHelper.VerificationIsEnabled = False
