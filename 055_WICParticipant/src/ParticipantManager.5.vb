@@ -126,6 +126,7 @@ Partial Public Class ParticipantManager
                     End If
                 End If
             Else
+                Return participant
                 If participant.Member.WicStatusCode = Wic.Common.Enums.WicStatusCode.Pregnant Then
                     'Get the data captured on related pregnancy certification hit remotely
                     participant.Pregnancy = GetPregnancy(participant.Member.StateWicId)
@@ -329,8 +330,8 @@ Partial Public Class ParticipantManager
         Catch ex As Exception
             If isInternalTransaction Then
                 DBHelper.RollbackTrans()
-                Throw
             End If
+            Throw
         Finally
             If DBHelper.inTransaction = False AndAlso _
                DBHelper.DatabaseConnection.State = ConnectionState.Open Then
