@@ -482,6 +482,7 @@ Partial Public Class ParticipantManager
             DBHelper.RollbackTrans()
             Throw
         Finally
+            DBHelper.VerificationIsEnabled = True
             certification = Nothing
             member = Nothing
             If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
