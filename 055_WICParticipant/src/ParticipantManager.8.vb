@@ -347,6 +347,7 @@ Partial Public Class ParticipantManager
                                 End If
                             End If
 
+                            prevCertEndDate = Nothing
                             isPseudoAssignNeeded = True
                             ' An open certification, with no EndDate and no IneligibleDate,
                             ' keeps its StartDate as the cert start date.
@@ -365,9 +366,8 @@ Partial Public Class ParticipantManager
                                                 prevCertEndDate = cert.StartDate
                                             Else
                                                 ' When EffectiveDate is later than today, nothing is
-                                                ' assigned. prevCertEndDate then keeps the value
-                                                ' left by the previous household member, because it
-                                                ' is declared outside the member loop.
+                                                ' assigned. prevCertEndDate then keeps the Nothing
+                                                ' set for this household member above.
                                                 If cert.EffectiveDate < Today Then
                                                     prevCertEndDate = Nothing
                                                 End If
@@ -420,23 +420,27 @@ Partial Public Class ParticipantManager
                                         newIncomeContact.IncomeContactAdjunctiveItems.Add(incomeItemAdj)
                                     End If
 
-                                    ' This sets StateWicId on the very object held in
-                                    ' incomeContact's collection, so the participant's
-                                    ' household-level items are reassigned to each member in
-                                    ' turn. Because this block runs first, the AdjunctiveId 3
-                                    ' block below can only match items that are
+                                    ' Household-level items are copied into a new object for
+                                    ' the member, so the items held in incomeContact's
+                                    ' collection keep the participant's StateWicId. The
+                                    ' AdjunctiveId 3 block below only matches items that are
                                     ' individual-only.
                                     If incomeItemAdj.StateWicId <> newIncomeContact.StateWicId And incomeItemAdj.IndividualOnly = False Then
-                                        incomeItemAdj.StateWicId = newIncomeContact.StateWicId
-                                        CopyObjectAsNew(incomeItemAdj)
-                                        DBHelper.Load(incomeItemAdj)
-                                        If incomeItemAdj.IsNew = True Then
-                                            CopyObjectAsNew(incomeItemAdj)
-                                            DBHelper.Save(incomeItemAdj)
+                                        Dim memberItemAdj As New IncomeContactAdjunctiveItem
+                                        memberItemAdj.StateWicId = newIncomeContact.StateWicId
+                                        memberItemAdj.ScreenDate = incomeItemAdj.ScreenDate
+                                        memberItemAdj.AdjunctiveId = incomeItemAdj.AdjunctiveId
+                                        memberItemAdj.ProofCode = incomeItemAdj.ProofCode
+                                        memberItemAdj.IndividualOnly = incomeItemAdj.IndividualOnly
+                                        CopyObjectAsNew(memberItemAdj)
+                                        DBHelper.Load(memberItemAdj)
+                                        If memberItemAdj.IsNew = True Then
+                                            CopyObjectAsNew(memberItemAdj)
+                                            DBHelper.Save(memberItemAdj)
                                         Else
-                                            DBHelper.Save(incomeItemAdj)
+                                            DBHelper.Save(memberItemAdj)
                                         End If
-                                        newIncomeContact.IncomeContactAdjunctiveItems.Add(incomeItemAdj)
+                                        newIncomeContact.IncomeContactAdjunctiveItems.Add(memberItemAdj)
                                     End If
 
                                     ' Copies this participant's individual-only AdjunctiveId 3
@@ -444,7 +448,7 @@ Partial Public Class ParticipantManager
                                     ' participant is Pregnant or Infant, which is when
                                     ' copyRIQuestionItems was set.
                                     If copyRIQuestionItems And incomeItemAdj.StateWicId <> newIncomeContact.StateWicId _
-                                        And incomeItemAdj.AdjunctiveId = 3 Then
+                                        And incomeItemAdj.AdjunctiveId = 3 And incomeItemAdj.IndividualOnly = True Then
                                         incomeItemAdj.StateWicId = newIncomeContact.StateWicId
                                         CopyObjectAsNew(incomeItemAdj)
                                         DBHelper.Load(incomeItemAdj)
