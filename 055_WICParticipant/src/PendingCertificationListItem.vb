@@ -85,9 +85,8 @@ Public Class PendingCertificationListItem
 	End Property
 
 	Public Sub New()
-		' MyBase.InitObject runs the HouseholdAddressLabel implementation, not the override
-		' below.
-		MyBase.InitObject()
+		' Me.InitObject runs the override below.
+		Me.InitObject()
 	End Sub
 
 	Protected Overrides Sub InitObject()
