@@ -604,6 +604,7 @@ Public Class QueuedCommunicationOfParticipants
             Return True
 
         Catch ex As Exception
+            WIC.Common.Logger.Error("UpdateParticipantInObrodorCommonCustomer failed for StateWicID " & StateWicID & ": " & ex.ToString())
             Return False
         End Try
 
