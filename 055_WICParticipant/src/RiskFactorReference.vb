@@ -415,6 +415,7 @@ Imports Wic.Participant.Mapping
         mIsDeleted = False
         mAgeCategoryDescription = ""
         mAmountBreastfeedingDescription = ""
+        mAmountBreastfeeding2Description = ""
         mDefaultFoodPrescriptionDetails = ""
         mWicStatusDescription = ""
         mCPAAssignedDescription = ""
