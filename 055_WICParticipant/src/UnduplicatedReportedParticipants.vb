@@ -247,9 +247,10 @@ Public Class UnduplicatedReportedParticipants
                 ' the typed UndupParticipation table instead of a new table called "Table".
                 .TableMappings.Add("Table", "UndupParticipation")
                 .SelectCommand = cmd
-                ' Fill adds to whatever the dataset already holds and nothing here clears it,
-                ' so repeated calls build on earlier rows. Fill opens a closed connection
+                ' Fill adds to whatever the dataset already holds, so the dataset is cleared
+                ' first and each call returns only its own rows. Fill opens a closed connection
                 ' itself and closes it again afterwards.
+                mUnduplicatedParticipantReportData.Clear()
                 .Fill(mUnduplicatedParticipantReportData)
             End With
 
