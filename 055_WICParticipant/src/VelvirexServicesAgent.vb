@@ -529,7 +529,7 @@ Public Class VelvirexServicesAgent
 
 
             'Velvirex SSN is only updatable if they have no value.
-            If SearchResult.SSN = SSN.Replace("-", "") Or SearchResult.SSN.Trim.Length > 0 Then
+            If SearchResult.SSN = SSN.Replace("-", "") Or SearchResult.SSN.Trim.Length > 0 OrElse (Me.mHideSSN AndAlso (String.Empty & GetExternalUpdateData(DCN).CommonSSN).Trim.Length > 0) Then
                 request.Add(CreateItem(WIC.Participant.VelvirexServicesAgent.Keys.SSN, ""))
             Else
                 request.Add(CreateItem(WIC.Participant.VelvirexServicesAgent.Keys.SSN, SSN.Replace("-", "")))
@@ -550,15 +550,17 @@ Public Class VelvirexServicesAgent
                 UpdateRequired = True
             End If
             ' A middle initial is added when none is stored, and replaced when the first
-            ' letters differ. It is never cleared. These branches do not set UpdateRequired.
+            ' letters differ. It is never cleared. Sending a value sets UpdateRequired.
             If SearchResult.MiddleInitial.Length = 0 Then
                 If MiddleInitial.Length > 0 Then
                     request.Add(CreateItem(WIC.Participant.VelvirexServicesAgent.Keys.MiddleName, MiddleInitial.Substring(0, 1)))
+                    UpdateRequired = True
                 Else
                     request.Add(CreateItem(WIC.Participant.VelvirexServicesAgent.Keys.MiddleName, ""))
                 End If
             ElseIf MiddleInitial.Length > 0 AndAlso SearchResult.MiddleInitial.Substring(0, 1) <> MiddleInitial.Substring(0, 1) Then
                 request.Add(CreateItem(WIC.Participant.VelvirexServicesAgent.Keys.MiddleName, MiddleInitial.Substring(0, 1)))
+                UpdateRequired = True
             Else
                 request.Add(CreateItem(WIC.Participant.VelvirexServicesAgent.Keys.MiddleName, ""))
             End If
@@ -759,11 +761,13 @@ Public Class VelvirexServicesAgent
 
         RemoteValue = RemoteRace.None
 
+        If RaceEthnicity IsNot Nothing Then
         RemoteValue = RemoteValue Or If(RaceEthnicity.IsAmericanIndian = "Y", RemoteRace.AmericanIndian, RemoteRace.None)
         RemoteValue = RemoteValue Or If(RaceEthnicity.IsAsian = "Y", RemoteRace.Asian, RemoteRace.None)
         RemoteValue = RemoteValue Or If(RaceEthnicity.IsBlack = "Y", RemoteRace.Black, RemoteRace.None)
         RemoteValue = RemoteValue Or If(RaceEthnicity.IsPacificIslander = "Y", RemoteRace.PacificIslander, RemoteRace.None)
         RemoteValue = RemoteValue Or If(RaceEthnicity.IsWhite = "Y", RemoteRace.White, RemoteRace.None)
+        End If
 
         ' With no race flag set, the value becomes Unknown (1), so the code sent is never all
         ' N.
