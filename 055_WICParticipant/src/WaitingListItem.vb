@@ -49,13 +49,12 @@ Public Class WaitingListItem
 
     Public Property Telephone1() As String
         Get
-            ' Only values that IsNumeric accepts are reformatted. Anything else, such as an
+            ' Only values of exactly ten digits are reformatted. Anything else, such as an
             ' already dashed number, is returned as stored.
-            If IsNumeric(mTelephone1) Then
-                ' Writes the formatted text back to the field. Example: "1234567890" becomes
-                ' "123-456-7890", and later reads return it unchanged because the dashes make
-                ' it non-numeric.
-                mTelephone1 = CDbl(mTelephone1).ToString("###-###-####")
+            If mTelephone1 Like "##########" Then
+                ' Returns the formatted text and leaves the field as stored. Example:
+                ' "1234567890" is returned as "123-456-7890".
+                Return mTelephone1.Substring(0, 3) & "-" & mTelephone1.Substring(3, 3) & "-" & mTelephone1.Substring(6)
             End If
             Return mTelephone1
         End Get
