@@ -249,12 +249,12 @@ Partial Public Class dsAdjEligibilityContact
         I.StateWicId = R.STATEWICID
         I.ScreenDate = R.SCREENDATE
         I.AdjunctiveId = R.ADJUNCTIVEID
-        I.ProofCode = R.PROOFCODE
-        I.IndividualOnly = (R.INDIVIDUALONLY = "Y")
+        If Not R.IsPROOFCODENull() Then I.ProofCode = R.PROOFCODE
+        If Not R.IsINDIVIDUALONLYNull() Then I.IndividualOnly = (R.INDIVIDUALONLY = "Y")
         I.CreateUserId = R.CREATEUSERID
         I.CreateDate = R.CREATEDTTM
-        I.ModifyUserId = R.MODIFYUSERID
-        I.ModifyDate = R.MODIFYDTTM
+        If Not R.IsMODIFYUSERIDNull() Then I.ModifyUserId = R.MODIFYUSERID
+        If Not R.IsMODIFYDTTMNull() Then I.ModifyDate = R.MODIFYDTTM
         
         Return I
         
@@ -423,7 +423,7 @@ Partial Public Class dsAdjEligibilityContact
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Function FindBySTATEWICIDSCREENDATEADJUNCTIVEID(ByVal STATEWICID As String, ByVal SCREENDATE As Date, ByVal ADJUNCTIVEID As Integer) As INCOMECONTACTADJUNCTIVEITEMRow
-            Return CType(Me.Rows.Find(New Object() {STATEWICID, SCREENDATE.ToString("MM/dd/yyyy"), ADJUNCTIVEID}),INCOMECONTACTADJUNCTIVEITEMRow)
+            Return CType(Me.Rows.Find(New Object() {STATEWICID, SCREENDATE, ADJUNCTIVEID}),INCOMECONTACTADJUNCTIVEITEMRow)
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
