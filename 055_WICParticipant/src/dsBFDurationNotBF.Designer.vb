@@ -519,7 +519,7 @@ Public Class dsBFDurationNotBF
             MyBase.Columns.Add(Me.columnBFStopBeforeEnd)
             Me.columnBFStopBeforeCert = New Global.System.Data.DataColumn("BFStopBeforeCert", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnBFStopBeforeCert)
-            Me.columnEthnicityDesc.Caption = "EthnicityCd"
+            Me.columnEthnicityDesc.Caption = "EthnicityDesc"
         End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
