@@ -774,6 +774,7 @@ Partial Public Class dsReportedParticipation
             Me.columnJanCnt.DefaultValue = CType(0, Integer)
             Me.columnFebCnt.DefaultValue = CType(0, Integer)
             Me.columnMarCnt.DefaultValue = CType(0, Integer)
+            Me.columnAprCnt.DefaultValue = CType(0, Integer)
             Me.columnMayCnt.DefaultValue = CType(0, Integer)
             Me.columnJunCnt.DefaultValue = CType(0, Integer)
             Me.columnJulCnt.DefaultValue = CType(0, Integer)
