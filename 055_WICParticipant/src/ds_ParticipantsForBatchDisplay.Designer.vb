@@ -2042,6 +2042,11 @@ Partial Public Class ds_ParticipantsForBatchDisplay
             Else
                 Me.SuggestedCuttoffDate = R2.SuggestedCuttoffDate
             End If
+            If R2.IsCertTermReasonDescNull Then
+                Me.SetCertTermReasonDescNull
+            Else
+                Me.CertTermReasonDesc = R2.CertTermReasonDesc
+            End If
         End Sub
         
     End Class
