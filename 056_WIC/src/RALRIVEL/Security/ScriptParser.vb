@@ -120,6 +120,7 @@ Namespace WIC.Security
             Dim sC2 As String
 
             SmallerSqlList.Clear()
+            mSmallerSql.Length = 0
             mIndex = 0
             mState = States.SQL
             mIsTokenStart = True
