@@ -75,7 +75,10 @@ Public Class SecurityCredentialsFactory
             If Convert.ToBoolean(objMgmtObj("IPEnabled")) Then
                 macAddr = objMgmtObj("MacAddress").ToString
             End If
+            objMgmtObj.Dispose()
         Next
+        objMgmtCol.Dispose()
+        objMgmtClass.Dispose()
         objMgmtClass = Nothing
         objMgmtObj = Nothing
         objMgmtCol = Nothing
