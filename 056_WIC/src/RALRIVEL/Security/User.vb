@@ -213,9 +213,9 @@ Namespace WIC.Security
         Public Overrides Sub Verify()
             Dim brokenRule As Rule
 
-            ' The pattern is not anchored. Any value holding a run of six or more non-space
-            ' characters passes, e.g. "abcdef" or a 20-character id, while "abc de" fails.
-            If Not Regex.IsMatch(UserId, "\S{6,15}") Then
+            ' The pattern is anchored. Only a value of six to fifteen non-space characters
+            ' passes, e.g. "abcdef", while a 20-character id or "abc de" fails.
+            If Not Regex.IsMatch(UserId, "^\S{6,15}$") Then
                 brokenRule = New Rule(Rule.LevelTypeEnum.ltError, "Invalid User Id", "", UserId)
                 Me.BrokenRules.Add(brokenRule)
                 ' Throws on the first broken rule, so the password is checked only once the user
@@ -225,7 +225,7 @@ Namespace WIC.Security
             End If
 
             If Not Regex.IsMatch(Password, "\S{6,15}") Then
-                brokenRule = New Rule(Rule.LevelTypeEnum.ltError, "Invalid Password Format", "", Password)
+                brokenRule = New Rule(Rule.LevelTypeEnum.ltError, "Invalid Password Format", "", "")
                 Me.BrokenRules.Add(brokenRule)
                 Throw New BusinessObjectException(Me.BrokenRules)
             End If
