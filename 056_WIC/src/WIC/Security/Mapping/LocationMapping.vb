@@ -9,9 +9,9 @@ Public Class LocationMapping
 
     Public Shared Function GetMappings() As DRALENIA.BPDS.DataAccess.FieldMappings
         If Mappings Is Nothing Then
-            Mappings = New DRALENIA.BPDS.DataAccess.FieldMappings
+            Dim built As New DRALENIA.BPDS.DataAccess.FieldMappings
 
-            With Mappings
+            With built
                 .TableName = "V_ALLLOCATIONS"
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("LocationId", "LocationID", True, "Integer", DRALENIA.BPDS.DataAccess.DataType.Int32, 4))
                 ' Both LocationId and ClinicId are flagged True, so a row is identified by the
@@ -28,6 +28,7 @@ Public Class LocationMapping
                 ' column.
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("LocationIsClinic", "LocationIsClinic", False, "Boolean", DRALENIA.BPDS.DataAccess.DataType.String, 1))
             End With
+            Mappings = built
         End If
 
         Return Mappings
