@@ -21,6 +21,7 @@ Public Class QueuedCommunicationOfUsers
         If (Me.ConnectToExternalUserDatabase AndAlso Me.ConnectToExternalClientDatabase) Then
             Me.CommunicateToExternalDatabase(UserProfile)
         Else
+            Me.CloseRemoteConnections()
             Me.PlaceIntoLocalQueue(UserProfile)
         End If
     End Sub
@@ -94,6 +95,7 @@ Public Class QueuedCommunicationOfUsers
             If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                 DBHelper.DatabaseConnection.Close()
             End If
+            Me.CloseRemoteConnections()
         End Try
     End Function
 
@@ -162,10 +164,12 @@ Public Class QueuedCommunicationOfUsers
             End If
 
             SQL = "declare @id int" & _
-            " set @id = (Select coalesce( max(QueuedUserID) , 0) + 1 From QueuedUser )" & _
+            " begin tran" & _
+            " set @id = (Select coalesce( max(QueuedUserID) , 0) + 1 From QueuedUser WITH (TABLOCKX, HOLDLOCK) )" & _
                 " Insert Into QueuedUser (QueuedUserID, username, password, lastname, firstname, active, QueuedDate, CommunicatedDate)" & _
                 " Values (@id, '" & EscapeSqlText(User.UserId.Trim()) & "', '" & EscapeSqlText(User.Password) & "', '" & EscapeSqlText(User.LastName) & _
-                "', '" & EscapeSqlText(User.FirstName) & "', '" & Active & "', getdate(), NULL)"
+                "', '" & EscapeSqlText(User.FirstName) & "', '" & Active & "', getdate(), NULL)" & _
+                " commit tran"
 
             DBHelper.ExecuteNonQuery(SQL)
         Catch ex As Exception
@@ -307,6 +311,16 @@ Public Class QueuedCommunicationOfUsers
         If value Is Nothing Then Return value
         Return value.Replace("'", "''")
     End Function
+
+    Private Sub CloseRemoteConnections()
+        If mRemoteUserDbHelper IsNot Nothing AndAlso Not mRemoteUserDbHelper.inTransaction AndAlso mRemoteUserDbHelper.DatabaseConnection.State = ConnectionState.Open Then
+            mRemoteUserDbHelper.DatabaseConnection.Close()
+        End If
+
+        If mRemoteClientDbHelper IsNot Nothing AndAlso Not mRemoteClientDbHelper.inTransaction AndAlso mRemoteClientDbHelper.DatabaseConnection.State = ConnectionState.Open Then
+            mRemoteClientDbHelper.DatabaseConnection.Close()
+        End If
+    End Sub
 
     Private Function DecryptPassword(ByVal Password As String) As String
         Dim PlainPassword As String
