@@ -144,6 +144,9 @@ Public Class Role
         Dim hasAccess As Boolean = False
         Dim curPermission As FeaturePermissionListItem
 
+        If mFeaturePermissionListItems Is Nothing Then
+            Return hasAccess
+        End If
         For Each curPermission In mFeaturePermissionListItems
             If curPermission.Equals(permission) Then
                 hasAccess = True
