@@ -353,7 +353,7 @@ Namespace WIC.Security
         End Function
 
         Public Function GetSystemRoles() As Roles
-            Dim roles As Roles = Nothing
+            Dim roles As Roles = New Roles()
             Try
                 DBHelper.Search(SystemRoleMapping.GetMappings(), roles)
 
@@ -1587,11 +1587,15 @@ Namespace WIC.Security
         Public Function ExecuteDatabaseUpdate() As Boolean
             Dim ds As dsDBVersion
             ds = ReadDBVersionDataSet()
-            ' No Finally wraps the update, so if ProcessDatabaseUpdate throws, the timeout stays
-            ' at 6000 instead of going back to 180.
+            ' A Finally wraps the update, so the timeout goes back to 180 even if
+            ' ProcessDatabaseUpdate throws.
             DBHelper.ExecutionTimeOut = 6000
-            Dim rc As Boolean = ProcessDatabaseUpdate(DBHelper, ds)
-            DBHelper.ExecutionTimeOut = 180
+            Dim rc As Boolean
+            Try
+                rc = ProcessDatabaseUpdate(DBHelper, ds)
+            Finally
+                DBHelper.ExecutionTimeOut = 180
+            End Try
             Return rc
         End Function
 
@@ -1915,8 +1919,9 @@ Namespace WIC.Security
                 Dim scriptVersion As String = CStr(pDBHelper.ExecuteScalar(strSQL))
                 Return scriptVersion
             Catch ex As Exception
-                ' Any failure, such as a missing DatabaseVersion table, also yields "". The update
-                ' then treats the database as having no scripts applied.
+                ' A missing DatabaseVersion table also yields "". The update then treats the
+                ' database as having no scripts applied. Other failures are rethrown.
+                If CInt(pDBHelper.ExecuteScalar("SELECT count(*) FROM sys.tables T WHERE T.name = 'DatabaseVersion'")) > 0 Then Throw
                 Return ""
             End Try
         End Function
@@ -1984,9 +1989,8 @@ Namespace WIC.Security
             Catch ex As Exception
 
 
-                ' On failure the error is shown in a message box and Nothing is returned instead
-                ' of an exception being thrown.
-                MsgBox(ex.ToString)
+                ' On failure the exception is rethrown to the caller.
+                Throw ex
             Finally
                 If Not (DBHelper.inTransaction) AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                     DBHelper.DatabaseConnection.Close()
