@@ -1188,8 +1188,8 @@ Namespace DataSyncServicesMIMETO
         ''' The action URI is split inside "MIMETOClinicID". The two halves must join exactly for the
         ''' server to match the SoapAction.
         ''' </summary>
-        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/DataSyncServicesMIMETO/MIMETO_ClinicDownloadSettingsDeleteByA"& _ 
-            "CMClinicID", RequestNamespace:="http://Localhost/Wic.Services/DataSyncServicesMIMETO", ResponseNamespace:="http://Localhost/Wic.Services/DataSyncServicesMIMETO", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://Localhost/Wic.Services/DataSyncServicesMIMETO/MIMETO_ClinicDownloadSettingsDeleteByMIME"& _ 
+            "TOClinicID", RequestNamespace:="http://Localhost/Wic.Services/DataSyncServicesMIMETO", ResponseNamespace:="http://Localhost/Wic.Services/DataSyncServicesMIMETO", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         <CompressionSoapExtensionAttribute()>  _
         Public Sub MIMETO_ClinicDownloadSettingsDeleteByMIMETOClinicID(ByVal sMIMETOClinicID As String)
             Me.Invoke("MIMETO_ClinicDownloadSettingsDeleteByMIMETOClinicID", New Object() {sMIMETOClinicID})
