@@ -44,12 +44,17 @@ Public Class FinancialServicesAgent
     End Function
 
     ''' <summary>
-    ''' There is no offline branch: this always calls the web service, whatever IsOnLine says.
+    ''' Offline, the call goes to FinancialManager and its result is returned as it is. Online,
     ''' Both objects are serialized first and sent together in one call. The return value is a
     ''' new BankException built from the reply, not BE itself, and an empty reply gives an empty
     ''' object.
     ''' </summary>
     Public Function SaveBankExceptionAndHistory(ByVal BE As BankException, ByVal BEH As BankExceptionHistory) As BankException
+        If Not IsOnLine Then
+            Dim financialManager As New FinancialManager
+            Return financialManager.SaveBankExceptionAndHistory(BE, BEH)
+        End If
+
         Dim xlt As New DRALENIA.BPDS.DataAccess.Translator
         Dim strBEXml As String = ""
         Dim strBEHXml As String = ""
