@@ -326,7 +326,7 @@ Public Class FoodInstrumentServiceAgent
     Public Function GetEBTFoodSetsByIssuanceNumber(ByVal EBTIssuanceNumber As Integer) As BO.EBTFoodSets
         ' The single number goes into the first element of an array so the batch lookup serves
         ' this case too.
-        Dim intAr(1) As Integer
+        Dim intAr(0) As Integer
         intAr(0) = EBTIssuanceNumber
 
         Return Me.GetEBTFoodSetsByIssuanceNumbers(intAr)
@@ -466,7 +466,7 @@ Public Class FoodInstrumentServiceAgent
                 Dim objectXml As String
                 objectXml = ServiceInstance.FoodInstrumentServices().SaveEBTIssuanceCrossrefs(strCrossRefs)
                 If objectXml = "" Then
-                    ebtIssuanceCrossRefs = Nothing
+                    updatedEBTIssuanceCrossRefs = Nothing
                 Else
                     trans.fromXML(objectXml, updatedEBTIssuanceCrossRefs)
                 End If
@@ -3209,8 +3209,8 @@ Public Class FoodInstrumentServiceAgent
                                 tblRedemptions = LocalDS.Tables(0)
                                 ' The fetched table is accepted before merging so its rows
                                 ' arrive unchanged. insertRowIndex records where the new rows
-                                ' start in redemptions, and the subtotal positions below are
-                                ' counted from it.
+                                ' start in redemptions, moving down one for each subtotal
+                                ' inserted, and the subtotal positions below are counted from it.
                                 tblRedemptions.AcceptChanges()
                                 Dim insertRowIndex As Integer = redemptions.Rows.Count
 
@@ -3237,6 +3237,7 @@ Public Class FoodInstrumentServiceAgent
                                             newRow.Item("GroupingCount") = totalCount
                                             newRow.Item("GroupingPaidAmount") = totalSum
                                             redemptions.Rows.InsertAt(newRow, insertRowIndex + zz)
+                                            insertRowIndex += 1
                                             redemptions.AcceptChanges()
                                             'increment the grand totals and reset the sub groups.
                                             grandTotalCount += totalCount
