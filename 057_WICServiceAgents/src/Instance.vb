@@ -211,6 +211,8 @@ Public Class Instance
         mCalendarServicesAgent = Nothing
         mSystemServicesAgent = Nothing
         mBreastfeedingServicesAgent = Nothing
+        mInventoryServicesAgent = Nothing
+        mNonWicServicesAgent = Nothing
         mFoodInstrumentServiceAgent = Nothing
         mVendorServicesAgent = Nothing
         mFinancialServicesAgent = Nothing
