@@ -21,7 +21,12 @@ Partial Public Class Participant
         ' action, namespaces and element names from that method. This call passes no userState,
         ' and the base class files all missing states under one shared key. A second such call
         ' started on this instance before the first completes throws ArgumentException.
-        Me.InvokeAsync("GetPotentialDuplicateParticipantsByStateWicIDs", New Object() {localAgencyId, stateId, stateWicId}, Nothing)
+        Me.InvokeAsync("GetPotentialDuplicateParticipantsByStateWicIDs", New Object() {localAgencyId, stateId, stateWicId}, AddressOf Me.OnGetPotentialDuplicateParticipantsByStateWicIDsInvokeCompleted)
+    End Sub
+
+    Private Sub OnGetPotentialDuplicateParticipantsByStateWicIDsInvokeCompleted(ByVal arg As Object)
+        Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg, System.Web.Services.Protocols.InvokeCompletedEventArgs)
+        RaiseEvent GetPotentialDuplicateParticipantsByStateWicIDsCompleted(Me, New GetPotentialDuplicateParticipantsByStateWicIDsCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
     End Sub
 
     '<remarks/>
@@ -123,7 +128,12 @@ Partial Public Class Participant
         ' The parameter names of this method, such as agencyid, never reach the wire.
         ' Serialization uses the synchronous method's signature, so only the order and types here
         ' must match it.
-        Me.InvokeAsync("GetInitialContactsReportData", New Object() {agencyid, breastfeeding, referralSourceId, participantTypeId, organizationId, ahead, combination, comparison}, Nothing)
+        Me.InvokeAsync("GetInitialContactsReportData", New Object() {agencyid, breastfeeding, referralSourceId, participantTypeId, organizationId, ahead, combination, comparison}, AddressOf Me.OnGetInitialContactsReportDataInvokeCompleted)
+    End Sub
+
+    Private Sub OnGetInitialContactsReportDataInvokeCompleted(ByVal arg As Object)
+        Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg, System.Web.Services.Protocols.InvokeCompletedEventArgs)
+        RaiseEvent GetInitialContactsReportDataCompleted(Me, New GetInitialContactsReportDataCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
     End Sub
 
     '<remarks/>
@@ -141,7 +151,12 @@ Partial Public Class Participant
     Public Sub GetBreastfeedingInitiationReportDataAsync(ByVal agencyid As Int32, ByVal fromDate As String, ByVal toDate As String)
         ' Like the call above, this passes no userState, so only one pending call without state is
         ' allowed per instance.
-        Me.InvokeAsync("GetBreastfeedingInitiationReportData", New Object() {agencyid, fromDate, toDate}, Nothing)
+        Me.InvokeAsync("GetBreastfeedingInitiationReportData", New Object() {agencyid, fromDate, toDate}, AddressOf Me.OnGetBreastfeedingInitiationReportDataInvokeCompleted)
+    End Sub
+
+    Private Sub OnGetBreastfeedingInitiationReportDataInvokeCompleted(ByVal arg As Object)
+        Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg, System.Web.Services.Protocols.InvokeCompletedEventArgs)
+        RaiseEvent GetBreastfeedingInitiationReportDataCompleted(Me, New GetBreastfeedingInitiationReportDataCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
     End Sub
 
     '<remarks/>
