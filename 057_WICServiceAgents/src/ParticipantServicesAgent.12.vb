@@ -232,6 +232,7 @@ Partial Public Class ParticipantServicesAgent
                 Dim _ErrorMessage As String = ""
                 _Translator.fromXML(_Results, _ErrorMessage)
                 _Translator = Nothing
+                Throw New Exception(_ErrorMessage)
             End If
         Else
             Dim _Manager As New ParticipantManager
@@ -251,6 +252,7 @@ Partial Public Class ParticipantServicesAgent
                 Dim _ErrorMessage As String = ""
                 _Translator.fromXML(_Results, _ErrorMessage)
                 _Translator = Nothing
+                Throw New Exception(_ErrorMessage)
             End If
         Else
             Dim _Manager As New ParticipantManager
@@ -290,6 +292,7 @@ Partial Public Class ParticipantServicesAgent
                 Dim _ErrorMessage As String = ""
                 _Translator.fromXML(_Results, _ErrorMessage)
                 _Translator = Nothing
+                Throw New Exception(_ErrorMessage)
             End If
         Else
             Dim _Manager As New ParticipantManager
