@@ -804,6 +804,7 @@ Partial Public Class ParticipantServicesAgent
                 participantManager.SavePostPartumInfant(postPartumInfant, postpartumInfantBfStopReasons)
                 participantManager = Nothing
             Catch ex As Exception
+                Throw ex
             End Try
         End If
     End Sub
