@@ -504,9 +504,9 @@ Partial Public Class ParticipantServicesAgent
 
                 ' A reply that begins with "<ERROR " is an error from the service, not
                 ' participant data, so it is raised instead of translated.
-                If xmlString.Substring(0, 7) <> "<ERROR " Then
+                If Not xmlString.StartsWith("<ERROR ", StringComparison.Ordinal) Then
                     Dim translator As New DRALENIA.BPDS.DataAccess.Translator
-                    translator.ReadXMLResponse(xmlString, participant, strAlertKeys, strErrMsg)
+                    If xmlString.Length > 0 Then translator.ReadXMLResponse(xmlString, participant, strAlertKeys, strErrMsg)
                     translator = Nothing
                     ' EndFunction is reached only on the online success path. It gets the
                     ' message read from the reply.
