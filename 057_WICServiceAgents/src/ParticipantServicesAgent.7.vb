@@ -147,6 +147,7 @@ Partial Public Class ParticipantServicesAgent
             ds.Merge(dt)
             Dim DSxml As String = ds.GetXml()
             Dim xml As String = ServiceInstance.ParticipantServices().SaveExternalIDs(DSxml)
+            Common.ObjectTranslator.CheckForException(xml)
             Return True
         End If
 
