@@ -405,6 +405,9 @@ Public Class ServiceInstance
             If Not mParticipantServices Is Nothing Then
                 mParticipantServices.Credentials = credentials
             End If
+            If Not mVendorAlertService Is Nothing Then
+                mVendorAlertService.Credentials = credentials
+            End If
 
         Catch ex As Exception
             ' Any failure goes back to the caller. Clients already updated before the failure keep
