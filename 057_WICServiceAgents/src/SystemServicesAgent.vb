@@ -960,11 +960,14 @@ Public Class SystemServicesAgent
                     st = Common.SessionSettings.Load
                     ' With the flag forced on, this call always takes the web service path even
                     ' when this agent was offline before.
-                    clinicIsOnline = Instance.SystemServicesAgent.IsClinicOnline(AgencyID, ServiceSiteID)
-                    st.IsOnLine = OnLineStatus
-                    st.Save()
-                    st = Common.SessionSettings.Load
-                    Me.IsOnLine = OnLineStatus          ' set the status back so the first and the last lines of code are the same
+                    Try
+                        clinicIsOnline = Instance.SystemServicesAgent.IsClinicOnline(AgencyID, ServiceSiteID)
+                    Finally
+                        st.IsOnLine = OnLineStatus
+                        st.Save()
+                        st = Common.SessionSettings.Load
+                        Me.IsOnLine = OnLineStatus          ' set the status back so the first and the last lines of code are the same
+                    End Try
                     If clinicIsOnline = True Then
                         ' clinic is online, return 1
                         result = 1
