@@ -1125,12 +1125,12 @@ Public Class VendorServicesAgent
 					oTranslator.toXML(EorF, EandFString)
 				End If
 
-				xmlString = ServiceInstance.VendorServices.SaveInventoryAuditAndEvent(startDate, description, inveString, EandFString, ParentID, ParentIsAnEvent, EorF.IsEvent)
+				xmlString = ServiceInstance.VendorServices.SaveInventoryAuditAndEvent(startDate, description, inveString, EandFString, ParentID, ParentIsAnEvent, EorF IsNot Nothing AndAlso EorF.IsEvent)
 				' objEvent is the caller's EorF instance itself, so clearing
 				' FollowupActivities and reading the reply into it changes the caller's
 				' object. With an empty reply the returned object keeps FollowupActivities as
 				' Nothing.
-				objEvent.FollowupActivities = Nothing
+				If objEvent IsNot Nothing Then objEvent.FollowupActivities = Nothing
 				If Not xmlString = "" Then
 					oTranslator.fromXML(xmlString, objEvent)
 				End If
@@ -3849,7 +3849,7 @@ Public Class VendorServicesAgent
 			Else
 
 				Dim oManager As New VendorManager
-				objAll = oManager.GetAllVendorsWithZones(excludingZoneId, -1)
+				objAll = oManager.GetAllVendorsWithZones(corporateparentid, excludingZoneId)
 				oManager = Nothing
 
 				Return objAll
@@ -4410,6 +4410,7 @@ Public Class VendorServicesAgent
 			If Me.IsOnLine Then
 				sVendorImage = ObjectTranslator.toXML(pVendorImage, False)
 				sResult = Me.ServiceInstance.VendorServices.SaveVendorImage(sVendorImage, pModifyUserId)
+				Return CType(ObjectTranslator.fromXML(sResult, GetType(VendorImage)), VendorImage)
 			Else
 				oVendorManager = New VendorManager
 				Return oVendorManager.SaveVendorImage(pVendorImage, pModifyUserId)
