@@ -59,6 +59,7 @@ Public NotInheritable Class FolderManager
 				End With
 				' The id is recorded only after Start succeeds.
 				AppendProcess(invokedFrom, myProcess.Id)
+				myProcess.Close()
 			Catch Ex As Exception
 				Throw (Ex)
 			End Try
@@ -84,6 +85,7 @@ Public NotInheritable Class FolderManager
 					.Start()
 				End With
 				AppendProcess(invokedFrom, myProcess.Id)
+				myProcess.Close()
 			Catch Ex As Exception
 				Throw (Ex)
 			End Try
@@ -163,14 +165,17 @@ Public NotInheritable Class FolderManager
 		Try
 			' Tracked processes count only when the entry assembly's name contains
 			' "ParticipantList". The first tracked process still running returns True.
-			If Reflection.Assembly.GetEntryAssembly.FullName.IndexOf("ParticipantList") > -1 AndAlso CurrentProcesses.Count > 0 Then
+			If Reflection.Assembly.GetEntryAssembly.FullName.IndexOf("ParticipantList") > -1 AndAlso CurrentProcesses.Count > 0 AndAlso Not CurrentProcesses(invokedFrom) Is Nothing Then
 				Dim idx As Integer
 				For idx = 0 To CurrentProcesses(invokedFrom).Count - 1
-					Dim proc As Process
-					proc = Process.GetProcessById(CInt(CurrentProcesses(invokedFrom)(idx)))
-					If Not proc.HasExited Then
-						Return (True)
-					End If
+					Try
+						Dim proc As Process
+						proc = Process.GetProcessById(CInt(CurrentProcesses(invokedFrom)(idx)))
+						If Not proc.HasExited Then
+							Return (True)
+						End If
+					Catch aex As ArgumentException
+					End Try
 				Next
 			ElseIf Reflection.Assembly.GetEntryAssembly.FullName.IndexOf("ParticipantFolder") > -1 Then
 				Return (True)
