@@ -358,6 +358,7 @@ Namespace Security
             Else
                 ServiceAgents.Instance.SecurityServicesAgent().SaveUserProfile(UserProfile)
             End If
+            password = True
             Return password
         End Function
 
@@ -390,12 +391,13 @@ Namespace Security
 
 
 
+            newPassword = True
             Return newPassword
         End Function
 
         Public Function IsExternalServerAvailable(ByVal UserId As String, ByVal Password As String) As Boolean
             Dim externalServerAvailable As Boolean
-            Dim credentials As SecurityCredentials = CType(SecurityCredentialsFactory.Create(mUserId, mPassword), SecurityCredentials)
+            Dim credentials As SecurityCredentials = CType(SecurityCredentialsFactory.Create(UserId, Password), SecurityCredentials)
             Dim servicesAgent As SecurityServicesAgent = ServiceAgents.Instance.SecurityServicesAgent(credentials)
             externalServerAvailable = servicesAgent.IsExternalSystemAvailable()
 
