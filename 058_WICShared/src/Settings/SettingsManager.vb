@@ -88,13 +88,13 @@ Namespace Settings
             ' Loads the cache and ensures this user has an entry before the file is rewritten.
             Dim savedSettings = GetSettings(userSettings.UserName)
 
-            If mUsersSettings.Item(0) Is Nothing Then
-                mUsersSettings.Item(0) = New UserSettings()
+            If savedSettings Is Nothing Then
+                savedSettings = New UserSettings()
             End If
 
-            mUsersSettings.Item(0).DefaultSettings.ClinicAppDefaultLocation.AgencyId = userSettings.DefaultSettings.ClinicAppDefaultLocation.AgencyId
+            savedSettings.DefaultSettings.ClinicAppDefaultLocation.AgencyId = userSettings.DefaultSettings.ClinicAppDefaultLocation.AgencyId
 
-            mUsersSettings.Item(0).DefaultSettings.ClinicAppDefaultLocation.ClinicId = userSettings.DefaultSettings.ClinicAppDefaultLocation.ClinicId
+            savedSettings.DefaultSettings.ClinicAppDefaultLocation.ClinicId = userSettings.DefaultSettings.ClinicAppDefaultLocation.ClinicId
 
             Dim fs As FileStream
             Dim soapFormatter As New SoapFormatter()
