@@ -53,15 +53,13 @@ Namespace Settings
                 Return Nothing
             End Get
             Set(ByVal Value As UserSettings)
-                Dim settings As UserSettings
-                For Each settings In Me
-                    If settings.UserName.Trim = userName.Trim Then
-                        settings = Value
+                For i As Integer = 0 To List.Count - 1
+                    If CType(List(i), UserSettings).UserName.Trim = userName.Trim Then
+                        List(i) = Value
+                        Return
                     End If
                 Next
-                settings = New UserSettings()
-                settings.UserName = userName
-                Me.Add(settings)
+                Me.Add(Value)
             End Set
         End Property
 
