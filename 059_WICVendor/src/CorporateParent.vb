@@ -404,7 +404,7 @@ Public Class CorporateParent
     ''' </summary>
     Public Sub AddOrUpdateAnAddress(ByVal ThisAddressRow As dsAddressesAndContacts.AddressesRow)
         AddOrUpdateAnAddress(ThisAddressRow.AddressCrossRefID, ThisAddressRow.TableName, ThisAddressRow.TableKey, ThisAddressRow.AddressType, CType(ThisAddressRow.AddressID, Integer), _
-            ThisAddressRow.Address1, ThisAddressRow.Address1, ThisAddressRow.City, ThisAddressRow.StateCd, ThisAddressRow.ZIPCode, ThisAddressRow.LegalMunicipalityID, ThisAddressRow.CountyCd)
+            ThisAddressRow.Address1, ThisAddressRow.Address2, ThisAddressRow.City, ThisAddressRow.StateCd, ThisAddressRow.ZIPCode, ThisAddressRow.LegalMunicipalityID, ThisAddressRow.CountyCd)
     End Sub
 
     Public Sub AddOrUpdateAnAddress(ByVal AddressCrossRefID As Integer, ByVal TableName As String, ByVal TableKey As String, ByVal AddressType As String, _
@@ -491,7 +491,7 @@ Public Class CorporateParent
         If ContactCrossRefID > 0 Then
             thisRow = CType(mAddressesAndContacts.Contacts.Select("ContactCrossRefID = " & ContactCrossRefID.ToString), dsAddressesAndContacts.ContactsRow())
         Else
-            thisRow = CType(mAddressesAndContacts.Contacts.Select("TableName = '" & TableName & "' AND TableKey = '" & TableKey & "' AND AddressType = '" & ContactType & "'"), dsAddressesAndContacts.ContactsRow())
+            thisRow = CType(mAddressesAndContacts.Contacts.Select("TableName = '" & TableName & "' AND TableKey = '" & TableKey & "' AND ContactType = '" & ContactType & "'"), dsAddressesAndContacts.ContactsRow())
         End If
         ' Only the first match is updated. An existing row keeps its TableName, TableKey and
         ' ContactType; only the details below are overwritten.
