@@ -240,9 +240,9 @@ Public Class CostContainmentCertificationDataManager
         sql &= "                       FA.[STARTDATE] <= '" & endDate.ToShortDateString & "') AND "
         ' Keeps only type and peer group pairs that above-50-percent vendors redeemed in the
         ' period. Regular-vendor rows therefore appear only beside an above-50 row for the same
-        ' pair. The pair is matched as text, so type '12' with peer group 3 gives '123'.
-        sql &= "       FI.[FOODINSTRUMENTTYPE] + Convert(VARCHAR(2), V.PEERGROUP, 0) "
-        sql &= "       IN (SELECT FI2.[FOODINSTRUMENTTYPE] + CONVERT(VARCHAR(2),V2.PEERGROUP,0) "
+        ' pair. The pair is matched as text, so type '12' with peer group 3 gives '12-3'.
+        sql &= "       FI.[FOODINSTRUMENTTYPE] + '-' + Convert(VARCHAR(2), V.PEERGROUP, 0) "
+        sql &= "       IN (SELECT FI2.[FOODINSTRUMENTTYPE] + '-' + CONVERT(VARCHAR(2),V2.PEERGROUP,0) "
         sql &= "             FROM FOODINSTRUMENT FI2 INNER JOIN "
         sql &= "                  VENDOR V2 ON FI2.[VENDORID] = V2.[VENDORID] "
         sql &= "            WHERE V2.[Above50PercentVendor] = 'Y' AND "
@@ -250,15 +250,15 @@ Public Class CostContainmentCertificationDataManager
         sql &= "                  V2.[DATEINITCONTRACT] <= '" & endDate.ToShortDateString & "' AND "
         sql &= "               NOT EXISTS (SELECT 1 "
         sql &= "                             FROM EVENT E "
-        sql &= "                            WHERE E.[VENDORID] = V.[VENDORID] AND "
+        sql &= "                            WHERE E.[VENDORID] = V2.[VENDORID] AND "
         sql &= "                                  E.[TYPE] IN(8, 25) AND "
         sql &= "                                  E.[STARTDATE] <= '" & endDate.ToShortDateString & "') AND "
         sql &= "               NOT EXISTS (SELECT 1 "
         sql &= "                             FROM FOLLOWUPACTIVITY FA "
-        sql &= "                            WHERE FA.[VENDORID] = V.[VENDORID] AND "
+        sql &= "                            WHERE FA.[VENDORID] = V2.[VENDORID] AND "
         sql &= "                                  FA.[TYPE] IN(8, 25) AND "
         sql &= "                                  FA.[STARTDATE] <= '" & endDate.ToShortDateString & "')"
-        sql &= "           GROUP BY FI2.[FOODINSTRUMENTTYPE] + CONVERT(VARCHAR(2),V2.PEERGROUP,0)) "
+        sql &= "           GROUP BY FI2.[FOODINSTRUMENTTYPE] + '-' + CONVERT(VARCHAR(2),V2.PEERGROUP,0)) "
         sql &= "GROUP BY FI.[FOODINSTRUMENTTYPE], V.PEERGROUP, PG.DESCRIPTION, V.[Above50PercentVendor] "
         ' Instrument type sorts as a number, so '9' comes before '10', and the cast needs every
         ' type to be numeric text. 'N' sorts before 'Y', which puts regular rows first within each
