@@ -464,7 +464,7 @@ Partial Public Class EBTMAR
         createTempSql.Append("				   This makes sure the record has already been inserted into the temp table, because the cursor " & vbNewLine)
         createTempSql.Append("				   is ordered by purchase date */ " & vbNewLine)
         createTempSql.Append("			    WHERE REDEEMEDITEMID = (select MAX(REDEEMEDITEMID)  " & vbNewLine)
-        createTempSql.Append("									    from FOODINSTRUMENTITEMREDEEMED  " & vbNewLine)
+        createTempSql.Append("									    from #TEMP_FOODINSTRUMENTITEMREDEEMED  " & vbNewLine)
         createTempSql.Append("									    where UPCCD = @UPCCD " & vbNewLine)
         createTempSql.Append("									    and PAIDAMOUNT = @PAIDAMOUNT " & vbNewLine)
         createTempSql.Append("									    and VENDORID = @VENDORID " & vbNewLine)
