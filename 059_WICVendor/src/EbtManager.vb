@@ -659,6 +659,7 @@ Public Class EBTNotification
                     notificationObj.MODIFYUSERID = mUserID
                     notificationObj.ModifyDate = Now
                     DBHelper.Save(notificationObj)
+                    row.Flag = " "
 
                 ElseIf row.Flag = "U" Then
                     notificationObj.NOTIFICATIONID = row.NotificationID
@@ -670,6 +671,7 @@ Public Class EBTNotification
                     notificationObj.MODIFYUSERID = mUserID
                     notificationObj.ModifyDate = Now
                     DBHelper.Save(notificationObj)
+                    row.Flag = " "
 
                 ElseIf row.Flag = "D" Then
                     notificationObj.NOTIFICATIONID = row.NotificationID
@@ -679,6 +681,7 @@ Public Class EBTNotification
                     If notificationObj.FIRSTNAME.Length <> 0 Then
                         DBHelper.Delete(notificationObj)
                     End If
+                    row.Flag = " "
                 End If
 
             Next
