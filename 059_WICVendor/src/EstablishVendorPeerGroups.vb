@@ -246,7 +246,7 @@ Public Class EstablishVendorPeerGroups
             sbSQLCmd.Append(ControlChars.NewLine)
             sbSQLCmd.Append("        CASE WHEN V.ANNUALFOODSALES IS NOT NULL")
             sbSQLCmd.Append(ControlChars.NewLine)
-            sbSQLCmd.Append("              AND V.ANNUALWICFOODSALES IS NOT NULL")
+            sbSQLCmd.Append("              AND V.ANNUALWICFOODSALES IS NOT NULL AND V.ANNUALWICFOODSALES > V.ANNUALFOODSALES * 0.5")
             sbSQLCmd.Append(ControlChars.NewLine)
             sbSQLCmd.Append("             THEN '*'")
             sbSQLCmd.Append(ControlChars.NewLine)
