@@ -66,10 +66,10 @@ Public Class FIRedeemed5DollarMax
             ' Finally block drops.
             If InvokedFrom = InvokedFromTypeEnum.Batch And IsHighRisk Then UpdateVendorHighRisk()
 
+            ReportHeading = LocalCache.BusinessRules.GetReportHeading()
+
             'Create Parameters for Report
             mReportData.SetReportParameters(CType(CreateReportParameters(), Wic.Reporting.IReportParameter()))
-
-            ReportHeading = LocalCache.BusinessRules.GetReportHeading()
 
             'Create DataSet
             mReportData.SetReportData(GetDataset())
@@ -232,7 +232,7 @@ Public Class FIRedeemed5DollarMax
                 SQLString &= "FROM " & vbNewLine
                 SQLString &= "FoodInstrument FI," & vbNewLine
                 SQLString &= "PEERGROUP P ," & vbNewLine
-                SQLString &= " PEERGROUPFOODINSTTYPEPRICE as pgfi " & vbNewLine
+                SQLString &= " (SELECT DISTINCT FOODINSTRUMENTTYPE, PEERGROUP FROM PEERGROUPFOODINSTTYPEPRICE) pgfi " & vbNewLine
                 SQLString &= "WHERE" & vbNewLine
                 SQLString &= "CAST(FI.PaidDate AS DATE)" & _
                                 " BETWEEN '" & Format(mMonthStartDate, Me.StandardDateFormat) & "'" & _
@@ -358,7 +358,7 @@ Public Class FIRedeemed5DollarMax
             DataColumn2 = New DataColumn()
             DataColumn2.ColumnName = "PeerGroup"
             DataColumn2.DataType = GetType(String)
-            DataColumn2.MaxLength = 2
+            DataColumn2.MaxLength = 3
             Datatable2.Columns.Add(DataColumn2)
 
             DataColumn2 = New DataColumn()
