@@ -87,8 +87,8 @@ Public Class FIRedeemed85PercentMax
             End If
 
             ' Create Parameters
-            mReportData.SetReportParameters(CreateReportParameters())
             ReportHeading = LocalCache.BusinessRules.GetReportHeading
+            mReportData.SetReportParameters(CreateReportParameters())
 
             ' Assign data
             mReportData.SetReportData(GetDataset())
@@ -352,9 +352,9 @@ Public Class FIRedeemed85PercentMax
             dc = New DataColumn
             dc.ColumnName = "PeerGroup"
             dc.DataType = GetType(String)
-            ' MaxLength 2 makes a longer peer group value raise an error when it is copied into
-            ' this table.
-            dc.MaxLength = 2
+            ' MaxLength 3 matches the PeerGroup column of the temp table, so every value it holds
+            ' can be copied into this table.
+            dc.MaxLength = 3
             dt.Columns.Add(dc)
             dc = New DataColumn
             dc.ColumnName = VendorReportingBase.TEMPTABLEPEERGROUPDESC
