@@ -72,7 +72,13 @@ Public Class FoodDistItemsAvgMaxPrices
 
         Finally
             ' Runs whether or not the steps above succeeded.
-            DBHelper.ExecuteNonQuery("DROP TABLE " & DBQualifier & myTempTableName)
+            If Len(myTempTableName) > 0 Then
+                Try
+                    DBHelper.ExecuteNonQuery("DROP TABLE " & DBQualifier & myTempTableName)
+                Catch
+                    ' The table may not have been created.
+                End Try
+            End If
 
             If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then DBHelper.DatabaseConnection.Close()
         End Try
