@@ -283,7 +283,7 @@ Public Class HighCostFoodInstruments
 
             For Each row As DataRow In ds.Tables(0).Rows
                 dr = dt.NewRow()
-                For indx As Int32 = 0 To ds.Tables(0).Columns.Count - 1
+                For indx As Int32 = 0 To dt.Columns.Count - 1
                     ' Values are copied by column name. Name lookup falls back to case-insensitive
                     ' matching, so "PEERGROUP" finds a procedure column named PeerGroup. A missing
                     ' column throws.
