@@ -227,13 +227,13 @@ Public Class LargeNumberFIRedeemedOutsideArea
 
         Try
             Dim sSql As String
-            sSql = "UPDATE " & DBQualifier & "VendorHighRisk V " & vbCrLf
+            sSql = "UPDATE V " & vbCrLf
             sSql = sSql & "SET OutsideArea = 'Y'" & vbCrLf
+            sSql = sSql & "FROM " & DBQualifier & "VendorHighRisk V " & vbCrLf
             sSql = sSql & "WHERE EXISTS(" & vbCrLf
             sSql = sSql & "SELECT T.VendorCode" & vbCrLf
             sSql = sSql & "FROM " & DBQualifier & mTempTableName & " T " & vbCrLf
-            sSql = sSql & "WHERE T.RowType = '1'" & vbCrLf
-            sSql = sSql & "AND T.VendorCode = V.VendorID" & vbCrLf
+            sSql = sSql & "WHERE T.VendorCode = V.VendorID" & vbCrLf
             ' HighRiskMonth is compared as the year followed by a two-digit month from StartDate.
             ' For example, month 3 becomes "03".
             sSql = sSql & "AND V.HighRiskMonth = '" & CStr(Year(CDate(StartDate))) & CStr(Month(CDate(StartDate))).PadLeft(2, "0"c) & "')" & vbCrLf
