@@ -251,6 +251,7 @@ Public Class LowVarianceVendorSummary
             sCmd &= " WHERE " & vbCrLf
             sCmd &= " P." & PeerGroup & " = QFI." & PeerGroup & vbCrLf
             sCmd &= " AND VNDR." & RedeemedVenId & " = QFI." & RedeemedVenId & vbCrLf
+            sCmd &= " AND V." & VendorID & " = QFI." & RedeemedVenId & vbCrLf
             sCmd &= " AND V.STORETYPEID=S.STORETYPEID "
             sCmd &= "  AND (S.VENDORTYPE NOT IN ('P','C'))"
             ' Keeps a type only when the vendor redeemed at least the VNDR_LOWVAR_MIN_NUM_FI
