@@ -51,11 +51,11 @@ Namespace Mapping
                 .Add(New FieldMapping("UpdateRecordCode", "UPDATERECORD", False, "String", BPDS.DataAccess.DataType.String, 1))
                 .Add(New FieldMapping("CreateUserId", "CREATEUSERID", False, "String", BPDS.DataAccess.DataType.String, 20, FieldMapping.FieldTypeEnum.Insert))
                 .Add(New FieldMapping("CreateDate", "CREATEDTTM", False, "Date", BPDS.DataAccess.DataType.Date, 0, FieldMapping.FieldTypeEnum.CreateDate))
-                ' Here the modify columns use the same field types as the create columns (Insert
-                ' and CreateDate). FollowupRelationshipMapping uses ReadOnly and AutoModify for
-                ' them instead.
-                .Add(New FieldMapping("ModifyUserId", "MODIFYUSERID", False, "String", BPDS.DataAccess.DataType.String, 20, FieldMapping.FieldTypeEnum.Insert))
-                .Add(New FieldMapping("ModifyDate", "MODIFYDTTM", False, "Date", BPDS.DataAccess.DataType.Date, 0, FieldMapping.FieldTypeEnum.CreateDate))
+                ' The modify user and date are audit fields (ModifyUserId, AutoModify): both are
+                ' stamped with the user and Now on every insert and update. FollowupRelationshipMapping
+                ' uses ReadOnly and AutoModify for them instead.
+                .Add(New FieldMapping("ModifyUserId", "MODIFYUSERID", False, "String", BPDS.DataAccess.DataType.String, 20, FieldMapping.FieldTypeEnum.ModifyUserId))
+                .Add(New FieldMapping("ModifyDate", "MODIFYDTTM", False, "Date", BPDS.DataAccess.DataType.Date, 0, FieldMapping.FieldTypeEnum.AutoModify))
                 .Add(New FieldMapping("Description", "DESCRIPTION", False, "String", BPDS.DataAccess.DataType.String, 70))
                 .Add(New FieldMapping("SubType", "SUBTYPE", False, "Int32", BPDS.DataAccess.DataType.Int32, 0, FieldMapping.FieldTypeEnum.Internal))
             End With
