@@ -27,8 +27,8 @@ Public Class VendorCommunicationMapping
 
 
             .Add(New FieldMapping("Sentdate", "SENTDATE", False, "Date", DataType.DateTime, 0))
-            ' This field carries the ModifyUserId role tag as well as the audit column below.
-            .Add(New FieldMapping("HowSent", "HOWSENT", False, "String", DataType.String, 16, FieldMapping.FieldTypeEnum.ModifyUserId))
+            ' This field carries no role tag; only the audit column below is tagged ModifyUserId.
+            .Add(New FieldMapping("HowSent", "HOWSENT", False, "String", DataType.String, 16))
 
             .Add(New FieldMapping("EmailAddress", "EMAILADDRESS", False, "String", DataType.String, 100))
             .Add(New FieldMapping("Fax", "FAX", False, "String", DataType.String, 20))
