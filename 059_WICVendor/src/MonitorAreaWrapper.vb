@@ -67,6 +67,7 @@ Public Class MonitorAreaWrapper
         Dim CurrentVTId As String
         Dim dsMonitorAreaRow As dsMonitorArea.MonitorAreaRow
         Dim CurrentDate As DateTime
+        Dim ownsConnection As Boolean = Not DBHelper.inTransaction
 
         ' One timestamp is taken before the loop, so every row in the batch gets the same
         ' @CurrentDateTime.
@@ -128,7 +129,7 @@ Public Class MonitorAreaWrapper
         Catch ex As Exception
             Throw ex
         Finally
-            If (Not DBHelper.DatabaseConnection Is Nothing) AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+            If ownsConnection AndAlso (Not DBHelper.DatabaseConnection Is Nothing) AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
                 DBHelper.DatabaseConnection.Close()
             End If
         End Try
