@@ -198,7 +198,7 @@ Partial Public Class ParticipantManager
                                         ' its list and the high ("H") cutoff from the first. A
                                         ' missing list or a blank WHOFieldValue falls back to
                                         ' 5.0 and 2.3.
-                                        If Not riskFactorThresholdList Is Nothing AndAlso riskFactorThresholdList.Count > 0 AndAlso riskFactorThresholdList.Item(1).WHOFieldValue <> "" Then
+                                        If Not riskFactorThresholdList Is Nothing AndAlso riskFactorThresholdList.Count > 1 AndAlso riskFactorThresholdList.Item(1).WHOFieldValue <> "" Then
                                             lowRA = riskFactorThresholdList.Item(1).WHOFieldValue
                                         Else
                                             lowRA = 5.0
@@ -239,7 +239,7 @@ Partial Public Class ParticipantManager
                                         ' CDC cutoffs read FieldValue instead of
                                         ' WHOFieldValue, using the same entry positions, with
                                         ' defaults of 10.0 and 5.0.
-                                        If Not riskFactorThresholdList Is Nothing AndAlso riskFactorThresholdList.Count > 0 AndAlso riskFactorThresholdList.Item(1).FieldValue <> "" Then
+                                        If Not riskFactorThresholdList Is Nothing AndAlso riskFactorThresholdList.Count > 1 AndAlso riskFactorThresholdList.Item(1).FieldValue <> "" Then
                                             lowRA = riskFactorThresholdList.Item(1).FieldValue
                                         Else
                                             lowRA = 10.0
@@ -388,7 +388,7 @@ Partial Public Class ParticipantManager
                                     weightForHeightWho = System.Math.Round(anthropStatisticsWHO.HeightForAgePercent, 2)
                                     If anthropStatisticsWHO.HeightForAgePercent > 0 Then
                                         riskFactorThresholdList = Me.GetRiskFactorThresholds(RiskFactorCode121, participant, "S")
-                                        If Not riskFactorThresholdList Is Nothing AndAlso riskFactorThresholdList.Count > 0 AndAlso riskFactorThresholdList.Item(1).WHOFieldValue <> "" Then
+                                        If Not riskFactorThresholdList Is Nothing AndAlso riskFactorThresholdList.Count > 1 AndAlso riskFactorThresholdList.Item(1).WHOFieldValue <> "" Then
                                             lowRA = riskFactorThresholdList.Item(1).WHOFieldValue
                                         Else
                                             lowRA = 5.0
@@ -426,7 +426,7 @@ Partial Public Class ParticipantManager
                                         weightForHeightPercent = System.Math.Round(anthropStatisticsCDC.HeightForAgePercent, 2)
                                         If weightForHeightPercent > 0 Then
                                             riskFactorThresholdList = Me.GetRiskFactorThresholds(RiskFactorCode121, participant, "S")
-                                            If Not riskFactorThresholdList Is Nothing AndAlso riskFactorThresholdList.Count > 0 AndAlso riskFactorThresholdList.Item(1).FieldValue <> "" Then
+                                            If Not riskFactorThresholdList Is Nothing AndAlso riskFactorThresholdList.Count > 1 AndAlso riskFactorThresholdList.Item(1).FieldValue <> "" Then
                                                 lowRA = riskFactorThresholdList.Item(1).FieldValue
                                             Else
                                                 lowRA = 10.0
@@ -460,7 +460,7 @@ Partial Public Class ParticipantManager
                             End If
                         ElseIf recentAnthropContact.WasRecumbent = False Then
                             riskFactorThresholdList = Me.GetRiskFactorThresholds(RiskFactorCode121, participant, "S")
-                            If Not riskFactorThresholdList Is Nothing AndAlso riskFactorThresholdList.Count > 0 AndAlso riskFactorThresholdList.Item(1).FieldValue <> "" Then
+                            If Not riskFactorThresholdList Is Nothing AndAlso riskFactorThresholdList.Count > 1 AndAlso riskFactorThresholdList.Item(1).FieldValue <> "" Then
                                 lowRA = riskFactorThresholdList.Item(1).FieldValue
                             Else
                                 lowRA = 10.0
@@ -551,7 +551,7 @@ Partial Public Class ParticipantManager
                         anthropStatisticsWBO = wboStatisticsCalculator.GetStatistics(age, Me.GetGenderType(participant), height, weight).AnthropStatistics
                         weightForHeightPercent = System.Math.Round(anthropStatisticsWBO.WeightForHeightPercent, 2) 'Per Defect 3207.  Round.
                         RiskFactorThresholdList = Me.GetRiskFactorThresholds(RiskFactorCode103, participant, "S")
-                        If Not RiskFactorThresholdList Is Nothing AndAlso RiskFactorThresholdList.Count > 0 AndAlso RiskFactorThresholdList.Item(1).WHOFieldValue <> "" Then
+                        If Not RiskFactorThresholdList Is Nothing AndAlso RiskFactorThresholdList.Count > 1 AndAlso RiskFactorThresholdList.Item(1).WHOFieldValue <> "" Then
                             lowRA = RiskFactorThresholdList.Item(1).WHOFieldValue
                         Else
                             lowRA = 5.0
@@ -584,7 +584,7 @@ Partial Public Class ParticipantManager
                         End If
 
                         RiskFactorThresholdList = Me.GetRiskFactorThresholds(RiskFactorCode103, participant, "S")
-                        If Not RiskFactorThresholdList Is Nothing AndAlso RiskFactorThresholdList.Count > 0 AndAlso RiskFactorThresholdList.Item(1).FieldValue <> "" Then
+                        If Not RiskFactorThresholdList Is Nothing AndAlso RiskFactorThresholdList.Count > 1 AndAlso RiskFactorThresholdList.Item(1).FieldValue <> "" Then
                             lowRA = RiskFactorThresholdList.Item(1).FieldValue
                         Else
                             lowRA = 10.0

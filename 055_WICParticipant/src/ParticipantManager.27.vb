@@ -160,13 +160,13 @@ Partial Public Class ParticipantManager
                                     isThresholdNumeric = thresholdValue
                                     setAddRiskFactor = True
                                 ElseIf mulThresholds < 25.0 Then
-                                    If mLowThresholds IsNot Nothing AndAlso mLowThresholds.Count > 0 AndAlso mLowThresholds(1).FieldValue <> "" Then
+                                    If mLowThresholds IsNot Nothing AndAlso mLowThresholds.Count > 1 AndAlso mLowThresholds(1).FieldValue <> "" Then
                                         thresholdValue = mLowThresholds(1).FieldValue
                                     Else
                                         thresholdValue = 35.0
                                     End If
 
-                                    If mHighThresholds IsNot Nothing AndAlso mHighThresholds.Count > 0 AndAlso mHighThresholds(1).FieldValue <> "" Then
+                                    If mHighThresholds IsNot Nothing AndAlso mHighThresholds.Count > 1 AndAlso mHighThresholds(1).FieldValue <> "" Then
                                         thresholdGainOver = mHighThresholds(1).FieldValue
                                     Else
                                         thresholdGainOver = 35.0
@@ -175,13 +175,13 @@ Partial Public Class ParticipantManager
                                     isThresholdNumeric = thresholdValue
                                     setAddRiskFactor = True
                                 ElseIf mulThresholds < 30.0 Then
-                                    If mLowThresholds IsNot Nothing AndAlso mLowThresholds.Count > 0 AndAlso mLowThresholds(2).FieldValue <> "" Then
+                                    If mLowThresholds IsNot Nothing AndAlso mLowThresholds.Count > 2 AndAlso mLowThresholds(2).FieldValue <> "" Then
                                         thresholdValue = mLowThresholds(2).FieldValue
                                     Else
                                         thresholdValue = 25.0
                                     End If
 
-                                    If mHighThresholds IsNot Nothing AndAlso mHighThresholds.Count > 0 AndAlso mHighThresholds(2).FieldValue <> "" Then
+                                    If mHighThresholds IsNot Nothing AndAlso mHighThresholds.Count > 2 AndAlso mHighThresholds(2).FieldValue <> "" Then
                                         thresholdGainOver = mHighThresholds(2).FieldValue
                                     Else
                                         thresholdGainOver = 25.0
@@ -191,13 +191,13 @@ Partial Public Class ParticipantManager
                                     setAddRiskFactor = True
                                 Else
 
-                                    If mLowThresholds IsNot Nothing AndAlso mLowThresholds.Count > 0 AndAlso mLowThresholds(3).FieldValue <> "" Then
+                                    If mLowThresholds IsNot Nothing AndAlso mLowThresholds.Count > 3 AndAlso mLowThresholds(3).FieldValue <> "" Then
                                         thresholdValue = mLowThresholds(3).FieldValue
                                     Else
                                         thresholdValue = 20.0
                                     End If
 
-                                    If mHighThresholds IsNot Nothing AndAlso mHighThresholds.Count > 0 AndAlso mHighThresholds(3).FieldValue <> "" Then
+                                    If mHighThresholds IsNot Nothing AndAlso mHighThresholds.Count > 3 AndAlso mHighThresholds(3).FieldValue <> "" Then
                                         thresholdGainOver = mHighThresholds(3).FieldValue
                                     Else
                                         thresholdGainOver = 20.0

@@ -393,13 +393,13 @@ Partial Public Class ParticipantManager
                     If (Not runoutThresholdList2 Is Nothing AndAlso runoutThresholdList2.Count > 0) AndAlso (runoutThresholdList2(0).FieldValue <> "") Then
                         Select Case typeOfPrenatalTable
                             Case 1
-                                startWeight = runoutThresholdList2(1).FieldValue
+                                If runoutThresholdList2.Count > 1 Then startWeight = runoutThresholdList2(1).FieldValue
                             Case 2
                                 startWeight = runoutThresholdList2(0).FieldValue
                             Case 3
-                                startWeight = runoutThresholdList2(2).FieldValue
+                                If runoutThresholdList2.Count > 2 Then startWeight = runoutThresholdList2(2).FieldValue
                             Case 4
-                                startWeight = runoutThresholdList2(3).FieldValue
+                                If runoutThresholdList2.Count > 3 Then startWeight = runoutThresholdList2(3).FieldValue
                         End Select
                     End If
 
@@ -633,13 +633,13 @@ Partial Public Class ParticipantManager
                                 'Do RiskFactor Thershold part.
 
                                 'Set Values
-                                If ((Not RiskFactorLoadedLM Is Nothing AndAlso RiskFactorLoadedLM.Count > 0) AndAlso (RiskFactorLoadedLM(1).FieldValue <> "")) Then
+                                If ((Not RiskFactorLoadedLM Is Nothing AndAlso RiskFactorLoadedLM.Count > 1) AndAlso (RiskFactorLoadedLM(1).FieldValue <> "")) Then
                                     prePregnancyWeightThreshouldValueLB = RiskFactorLoadedLM(1).FieldValue
                                 Else
                                     prePregnancyWeightThreshouldValueLB = -2
                                 End If
 
-                                If (Not RiskFactorLoadedHM Is Nothing AndAlso RiskFactorLoadedHM.Count > 0) AndAlso (RiskFactorLoadedHM(1).FieldValue <> "") Then
+                                If (Not RiskFactorLoadedHM Is Nothing AndAlso RiskFactorLoadedHM.Count > 1) AndAlso (RiskFactorLoadedHM(1).FieldValue <> "") Then
                                     highPrePregnancyWeightThreshouldValueLB = RiskFactorLoadedHM(1).FieldValue
                                 Else
                                     highPrePregnancyWeightThreshouldValueLB = -2
@@ -668,12 +668,12 @@ Partial Public Class ParticipantManager
                                     End If
                                 End If
 
-                                If ((Not RiskFactorLoadedLM Is Nothing AndAlso RiskFactorLoadedLM.Count > 0) AndAlso (RiskFactorLoadedLM(2).FieldValue <> "")) Then
+                                If ((Not RiskFactorLoadedLM Is Nothing AndAlso RiskFactorLoadedLM.Count > 2) AndAlso (RiskFactorLoadedLM(2).FieldValue <> "")) Then
                                     prePregnancyWeightThreshouldValueLB = RiskFactorLoadedLM(2).FieldValue
                                 Else
                                     prePregnancyWeightThreshouldValueLB = -2
                                 End If
-                                If (Not RiskFactorLoadedHM Is Nothing AndAlso RiskFactorLoadedHM.Count > 0) AndAlso (RiskFactorLoadedHM(2).FieldValue <> "") Then
+                                If (Not RiskFactorLoadedHM Is Nothing AndAlso RiskFactorLoadedHM.Count > 2) AndAlso (RiskFactorLoadedHM(2).FieldValue <> "") Then
                                     highPrePregnancyWeightThreshouldValueLB = RiskFactorLoadedHM(2).FieldValue
                                 Else
                                     highPrePregnancyWeightThreshouldValueLB = -2
