@@ -448,6 +448,7 @@ Partial Public Class ParticipantManager
             End If
             Throw
         Finally
+            DBHelper.VerificationIsEnabled = True
             DBUtil.Close(DBHelper)
         End Try
     End Function
