@@ -449,16 +449,21 @@ Partial Public Class ParticipantManager
                                     ' copyRIQuestionItems was set.
                                     If copyRIQuestionItems And incomeItemAdj.StateWicId <> newIncomeContact.StateWicId _
                                         And incomeItemAdj.AdjunctiveId = 3 And incomeItemAdj.IndividualOnly = True Then
-                                        incomeItemAdj.StateWicId = newIncomeContact.StateWicId
-                                        CopyObjectAsNew(incomeItemAdj)
-                                        DBHelper.Load(incomeItemAdj)
-                                        If incomeItemAdj.IsNew = True Then
-                                            CopyObjectAsNew(incomeItemAdj)
-                                            DBHelper.Save(incomeItemAdj)
+                                        Dim memberItemAdj As New IncomeContactAdjunctiveItem
+                                        memberItemAdj.StateWicId = newIncomeContact.StateWicId
+                                        memberItemAdj.ScreenDate = incomeItemAdj.ScreenDate
+                                        memberItemAdj.AdjunctiveId = incomeItemAdj.AdjunctiveId
+                                        memberItemAdj.ProofCode = incomeItemAdj.ProofCode
+                                        memberItemAdj.IndividualOnly = incomeItemAdj.IndividualOnly
+                                        CopyObjectAsNew(memberItemAdj)
+                                        DBHelper.Load(memberItemAdj)
+                                        If memberItemAdj.IsNew = True Then
+                                            CopyObjectAsNew(memberItemAdj)
+                                            DBHelper.Save(memberItemAdj)
                                         Else
-                                            DBHelper.Save(incomeItemAdj)
+                                            DBHelper.Save(memberItemAdj)
                                         End If
-                                        newIncomeContact.IncomeContactAdjunctiveItems.Add(incomeItemAdj)
+                                        newIncomeContact.IncomeContactAdjunctiveItems.Add(memberItemAdj)
                                     End If
                                 Next
                             End If
