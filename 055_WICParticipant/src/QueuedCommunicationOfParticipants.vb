@@ -642,6 +642,7 @@ Public Class QueuedCommunicationOfParticipants
             Return True
 
         Catch ex As Exception
+            WIC.Common.Logger.Error("UpdateParticipantInVelvirexCommonArea failed for StateWicID " & StateWicID & ": " & ex.ToString())
             Return False
         End Try
 
