@@ -507,11 +507,13 @@ Partial Public Class ParticipantManager
                 c_Sql &= "DateOfBirth = '" & UpdateData.CommonDOB.ToShortDateString & "' , "
             End If
 
-            ' The same trailing-separator cut as the automatic update, so at least one of gender
-            ' or date of birth must differ.
-            c_Sql = c_Sql.Substring(0, c_Sql.Length - 2) & " Where StateWicID = '" & EscapeSqlText(UpdateData.StateWicID) & "'"
+            ' The same trailing-separator cut as the automatic update. When neither gender nor
+            ' date of birth differs, the member is not updated.
+            If c_Sql <> "Update Member Set " Then
+                c_Sql = c_Sql.Substring(0, c_Sql.Length - 2) & " Where StateWicID = '" & EscapeSqlText(UpdateData.StateWicID) & "'"
 
-            DBHelper.ExecuteNonQuery(c_Sql)
+                DBHelper.ExecuteNonQuery(c_Sql)
+            End If
 
 
             ' Accepts every open rejection for the member, whatever its DataElement, not only
