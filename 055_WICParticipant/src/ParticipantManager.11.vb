@@ -504,7 +504,7 @@ Partial Public Class ParticipantManager
             End If
 
             If UpdateData.SpiritDOB.ToShortDateString <> UpdateData.CommonDOB.ToShortDateString Then
-                c_Sql &= "DateOfBirth = '" & UpdateData.CommonDOB.ToShortDateString & "' , "
+                c_Sql &= "DateOfBirth = '" & UpdateData.CommonDOB.Date.ToString("yyyy-MM-dd'T'HH:mm:ss.fff", System.Globalization.CultureInfo.InvariantCulture) & "' , "
             End If
 
             ' The same trailing-separator cut as the automatic update. When neither gender nor

@@ -575,7 +575,7 @@ Partial Public Class ParticipantManager
             ' order. Unless the caller has a transaction open, a failed delete leaves the
             ' member rows already cleared. Quotes in the user name are doubled so the name
             ' stays inside its string literal.
-            DBHelper.ExecuteNonQuery("Update member set medicalhomeid= NULL , modifyuserid = '" & Replace(DBHelper.User, "'", "''") & "', modifydttm = '" & Now & "' where medicalhomeid=" & medicalHome.MedicalHomeId)
+            DBHelper.ExecuteNonQuery("Update member set medicalhomeid= NULL , modifyuserid = '" & Replace(DBHelper.User, "'", "''") & "', modifydttm = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss.fff", System.Globalization.CultureInfo.InvariantCulture) & "' where medicalhomeid=" & medicalHome.MedicalHomeId)
             DBHelper.Delete(medicalHome)
         Catch ex As Exception
             Throw

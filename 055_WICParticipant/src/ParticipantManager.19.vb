@@ -324,7 +324,7 @@ Partial Public Class ParticipantManager
             If ex.Message.IndexOf(DuplicateKey) > -1 Then
                 ' Besides clearing fixedlocationid, the update stamps the current DBHelper
                 ' user and time on each affected member row.
-                Dim sql As String = "update member set fixedlocationid = null ,modifyuserid = '" & DBHelper.User & "', modifydttm = '" & Now & "' where fixedlocationid = " & fixedLocationListItem.FixedLocationId
+                Dim sql As String = "update member set fixedlocationid = null ,modifyuserid = '" & DBHelper.User & "', modifydttm = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss.fff", System.Globalization.CultureInfo.InvariantCulture) & "' where fixedlocationid = " & fixedLocationListItem.FixedLocationId
                 DBHelper.ExecuteNonQuery(sql)
                 DBHelper.Delete(fixedLocationListItem)
             Else
