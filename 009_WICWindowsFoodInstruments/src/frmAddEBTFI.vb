@@ -323,9 +323,8 @@ Public Class frmAddEBTFI
 
     Public Property LastUseDate() As Date
         Get
-            ' Round-trips through MM/dd/yyyy text to drop the time part. CDate parses that
-            ' text with the current culture.
-            Return CDate(mLastUseDate.ToString("MM/dd/yyyy"))
+            ' Takes only the date part to drop the time part.
+            Return mLastUseDate.Date
         End Get
         Set(ByVal Value As Date)
             mLastUseDate = Value

@@ -276,11 +276,11 @@ Public Class AdjunctiveEligibilityContact
         Try
             ' A row with the same participant, day and program is overwritten in place. Adding
             ' a second one would clash with the three-column key.
-            If HasAdjunctiveID(ADJUNCTIVEID, StateWICID, Format(SCREENDATE, "MM/dd/yyyy")) Then
+            If HasAdjunctiveID(ADJUNCTIVEID, StateWICID, SCREENDATE.Date) Then
                 Dim AdjunctiveEligibilityContactRow1 As dsAdjEligibilityContact.INCOMECONTACTADJUNCTIVEITEMRow
-                ' The date is formatted without a time so the key lookup matches the stored
+                ' The time is dropped from the date so the key lookup matches the stored
                 ' day.
-                AdjunctiveEligibilityContactRow1 = mAdjunctiveEligibilityContactDS.INCOMECONTACTADJUNCTIVEITEM.FindBySTATEWICIDSCREENDATEADJUNCTIVEID(StateWICID, Format(SCREENDATE, "MM/dd/yyyy"), ADJUNCTIVEID)
+                AdjunctiveEligibilityContactRow1 = mAdjunctiveEligibilityContactDS.INCOMECONTACTADJUNCTIVEITEM.FindBySTATEWICIDSCREENDATEADJUNCTIVEID(StateWICID, SCREENDATE.Date, ADJUNCTIVEID)
 
                 AdjunctiveEligibilityContactRow1.STATEWICID = StateWICID
                 AdjunctiveEligibilityContactRow1.SCREENDATE = SCREENDATE
@@ -327,7 +327,7 @@ Public Class AdjunctiveEligibilityContact
 
         ' A missing row is a no-op. A found row is taken out of the table rather than marked
         ' Deleted.
-        AdjunctiveEligibilityContactRow = mAdjunctiveEligibilityContactDS.INCOMECONTACTADJUNCTIVEITEM.FindBySTATEWICIDSCREENDATEADJUNCTIVEID(StateWICID, SCREENDATE.ToString("MM/dd/yyyy"), ADJUNCTIVEID)
+        AdjunctiveEligibilityContactRow = mAdjunctiveEligibilityContactDS.INCOMECONTACTADJUNCTIVEITEM.FindBySTATEWICIDSCREENDATEADJUNCTIVEID(StateWICID, SCREENDATE.Date, ADJUNCTIVEID)
 
         If AdjunctiveEligibilityContactRow IsNot Nothing Then
             mAdjunctiveEligibilityContactDS.INCOMECONTACTADJUNCTIVEITEM.RemoveINCOMECONTACTADJUNCTIVEITEMRow(AdjunctiveEligibilityContactRow)

@@ -35,11 +35,10 @@ Partial Public Class ParticipantServicesAgent
                 dsIncomeContactAdjunctive.ReadXml(reader)
                 ' used to fix time zone issues.
                 For Each row As dsAdjEligibilityContact.INCOMECONTACTADJUNCTIVEITEMRow In dsIncomeContactAdjunctive.INCOMECONTACTADJUNCTIVEITEM.Rows
-                    ' Formatting to MM/dd/yyyy and parsing back drops the time of day, so 14:30 on
-                    ' a given day becomes 00:00 that same day. CDate parses with the current
-                    ' culture, so day and month stay in place only where that culture reads month
-                    ' first. A row whose SCREENDATE is null throws on the typed read.
-                    row.SCREENDATE = CDate(Format(row.SCREENDATE, "MM/dd/yyyy"))
+                    ' Taking only the date part drops the time of day, so 14:30 on
+                    ' a given day becomes 00:00 that same day. A row whose SCREENDATE is null
+                    ' throws on the typed read.
+                    row.SCREENDATE = row.SCREENDATE.Date
                 Next
                 Return dsIncomeContactAdjunctive
             Else
@@ -101,10 +100,10 @@ Partial Public Class ParticipantServicesAgent
                 dsAdjEligibilityContact.ReadXml(reader)
                 ' used to fix time zone issues.
                 For Each row As WIC.Participant.dsAdjEligibilityContact.INCOMECONTACTADJUNCTIVEITEMRow In dsAdjEligibilityContact.INCOMECONTACTADJUNCTIVEITEM.Rows
-                    ' This is the same time-dropping round trip as in
+                    ' This is the same time-dropping step as in
                     ' GetAdjunctiveIDsFromContacts. The offline branch returns the manager's dates
                     ' without that step.
-                    row.SCREENDATE = CDate(Format(row.SCREENDATE, "MM/dd/yyyy"))
+                    row.SCREENDATE = row.SCREENDATE.Date
                 Next
                 Return dsAdjEligibilityContact
             Else
@@ -138,9 +137,9 @@ Partial Public Class ParticipantServicesAgent
                 dsAdjEligibilityContact.ReadXml(reader)
                 ' used to fix time zone issues.
                 For Each row As WIC.Participant.dsAdjEligibilityContact.INCOMECONTACTADJUNCTIVEITEMRow In dsAdjEligibilityContact.INCOMECONTACTADJUNCTIVEITEM.Rows
-                    ' This is the same time-dropping round trip as above, applied only to online
+                    ' This is the same time-dropping step as above, applied only to online
                     ' results.
-                    row.SCREENDATE = CDate(Format(row.SCREENDATE, "MM/dd/yyyy"))
+                    row.SCREENDATE = row.SCREENDATE.Date
                 Next
                 Return dsAdjEligibilityContact
             Else

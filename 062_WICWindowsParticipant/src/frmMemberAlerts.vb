@@ -352,9 +352,9 @@ Public Class frmMemberAlerts
                 ' column, as "Last, First " or "Last, First M.". Running this loop again would
                 ' append the first name a second time.
                 AlertListItems(i).MemberLastName = strName
-                ' Formatting and parsing back drops the time of day, so alerts from the same day
+                ' Taking only the date part drops the time of day, so alerts from the same day
                 ' tie on date and are then ordered by first name.
-                CType(AlertListItems(i), Alert).ActiveDate = CDate(Format(CType(AlertListItems(i), Alert).ActiveDate, "MM/dd/yyyy"))
+                CType(AlertListItems(i), Alert).ActiveDate = CType(AlertListItems(i), Alert).ActiveDate.Date
             Next
 
             ' Names and dates must be rewritten before PopulateDataGrid copies and sorts the list.

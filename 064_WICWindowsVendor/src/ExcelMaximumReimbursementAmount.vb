@@ -73,7 +73,7 @@ Public Class ExcelMaximumReimbursementAmount
             ' the 28th or 29th, and Month 12 rolls into month 13, giving 12/31 of the same year.
             mEndDate = DateSerial(Year, Month + 1, 0)
             mEndDate = Format(CDate(mEndDate), "MM/dd/yyyy")
-            mReportDate = CDate(Today.ToString("MM/dd/yyyy"))
+            mReportDate = Today
 
             objTrans.fromXML(ServiceInstance.VendorServices.GetStatement(90001), State)
 
