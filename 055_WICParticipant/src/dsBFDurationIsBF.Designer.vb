@@ -522,9 +522,9 @@ Partial Public Class dsBFDurationIsBF
             MyBase.Columns.Add(Me.columnBFCurrent)
             Me.columnBFAmountCd = New Global.System.Data.DataColumn("BFAmountCd", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnBFAmountCd)
-            Me.columnEthnicityDesc.Caption = "EthnicityCd"
-            Me.columnBFCurrent.Caption = "BFStopBeforeEnd"
-            Me.columnBFAmountCd.Caption = "BFStopBeforeCert"
+            Me.columnEthnicityDesc.Caption = "EthnicityDesc"
+            Me.columnBFCurrent.Caption = "BFCurrent"
+            Me.columnBFAmountCd.Caption = "BFAmountCd"
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
