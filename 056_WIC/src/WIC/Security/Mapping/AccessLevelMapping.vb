@@ -17,9 +17,9 @@ Namespace WIC.Security.Mapping
         ''' </summary>
         Public Shared Function GetMappings() As FieldMappings
             If Mappings Is Nothing Then
-                Mappings = New FieldMappings
+                Dim built As New FieldMappings
 
-                With Mappings
+                With built
                     .TableName = "ACCESSLEVEL"
                     '// SYSTEM CONTROL
                     .Add(New FieldMapping("AccessLevelId", "ACCESSLEVELID", True, "Int32", DataType.Int32))
@@ -29,6 +29,7 @@ Namespace WIC.Security.Mapping
                     .Add(New FieldMapping("ModifyUserId", "MODIFYUSERID", False, "String", DataType.String, 20, FieldMapping.FieldTypeEnum.ControlModifyUser))
                     .Add(New FieldMapping("ModifyDate", "MODIFYDTTM", False, "Date", DataType.Date, 0, FieldMapping.FieldTypeEnum.ControlModifyDate))
                 End With
+                Mappings = built
             End If
             Return Mappings
         End Function

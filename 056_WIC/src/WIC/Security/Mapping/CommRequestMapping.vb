@@ -18,9 +18,9 @@ Namespace WIC.Security.Mapping
         ''' </summary>
         Public Shared Function GetMappings() As FieldMappings
             If Mappings Is Nothing Then
-                Mappings = New FieldMappings
+                Dim built As New FieldMappings
 
-                With Mappings
+                With built
                     .TableName = "COMMREQUEST"
                     ' ProcessName and SystemName are both passed True as the third argument, the
                     ' flag the id columns get in the other mappings.
@@ -46,6 +46,7 @@ Namespace WIC.Security.Mapping
                     .Add(New FieldMapping("FromEmailAddress", "FROMEMAILADDRESS", False, "String", DataType.String, 100))
 
                 End With
+                Mappings = built
             End If
 
             Return Mappings

@@ -17,8 +17,8 @@ Public Class FeaturePermissionListItemMapping
     ''' </summary>
     Public Shared Function GetMappings() As FieldMappings
         If Mappings Is Nothing Then
-            Mappings = New FieldMappings
-            With Mappings
+            Dim built As New FieldMappings
+            With built
                 .TableName = "V_ROLEPERMISSION"
                 .Add(New FieldMapping("PermissionId", "PermissionID", False, "Int32", DRALENIA.BPDS.DataAccess.DataType.Int32, 4, DRALENIA.BPDS.DataAccess.FieldMapping.FieldTypeEnum.IgnoreOnInsertOrUpdate))
                 ' AccessLevel and Feature are Int32 id properties. Like PermissionId, they are
@@ -30,6 +30,7 @@ Public Class FeaturePermissionListItemMapping
                 .Add(New FieldMapping("AccessLevelDescription", "AccessDescription", False, "String", DRALENIA.BPDS.DataAccess.DataType.String, 0))
                 .Add(New FieldMapping("FeatureGroup", "FeatureGroup", False, "String", DRALENIA.BPDS.DataAccess.DataType.String, 0))
             End With
+            Mappings = built
         End If
 
         Return Mappings

@@ -10,9 +10,9 @@ Public Class RemoteMachineMapping
 
     Public Shared Function GetMappings() As DRALENIA.BPDS.DataAccess.FieldMappings
         If Mappings Is Nothing Then
-            Mappings = New DRALENIA.BPDS.DataAccess.FieldMappings
+            Dim built As New DRALENIA.BPDS.DataAccess.FieldMappings
 
-            With Mappings
+            With built
                 .TableName = "REMOTEMACHINE"
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("MachineID", "MACHINEID", True, "String", DRALENIA.BPDS.DataAccess.DataType.String, 100))
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("Description", "DESCRIPTION", False, "String", DRALENIA.BPDS.DataAccess.DataType.String, 100))
@@ -30,6 +30,7 @@ Public Class RemoteMachineMapping
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("ForcedCheckIn", "FORCEDCHECKIN", False, "String", DRALENIA.BPDS.DataAccess.DataType.AnsiStringFixedLength, 1))
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("Approved", "Approved", False, "String", DRALENIA.BPDS.DataAccess.DataType.String, 1))
             End With
+            Mappings = built
         End If
 
         Return Mappings

@@ -11,11 +11,12 @@ Public Class StaffMemberListItemMapping
     ''' </summary>
     Public Shared Function GetMappings() As DRALENIA.BPDS.DataAccess.FieldMappings
         If Mappings Is Nothing Then
-            Mappings = New DRALENIA.BPDS.DataAccess.FieldMappings
+            Dim built As New DRALENIA.BPDS.DataAccess.FieldMappings
 
-            With Mappings
+            With built
                 .TableName = "UserLocationRole"
             End With
+            Mappings = built
         End If
 
         Return Mappings

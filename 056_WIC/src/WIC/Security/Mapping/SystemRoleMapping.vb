@@ -13,13 +13,14 @@ Public Class SystemRoleMapping
     ''' </summary>
     Public Shared Function GetMappings() As DRALENIA.BPDS.DataAccess.FieldMappings
         If Mappings Is Nothing Then
-            Mappings = New DRALENIA.BPDS.DataAccess.FieldMappings
+            Dim built As New DRALENIA.BPDS.DataAccess.FieldMappings
 
-            With Mappings
+            With built
                 .TableName = "ROLE"
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("RoleId", "RoleID", False, "Integer", DRALENIA.BPDS.DataAccess.DataType.Int32, 4))
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("Name", "RoleName", False, "String", DRALENIA.BPDS.DataAccess.DataType.String, 50))
             End With
+            Mappings = built
         End If
 
         Return Mappings

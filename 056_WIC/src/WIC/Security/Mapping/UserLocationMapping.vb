@@ -9,9 +9,9 @@ Public Class UserLocationMapping
     ''' </summary>
     Public Shared Function GetMappings() As DRALENIA.BPDS.DataAccess.FieldMappings
         If Mappings Is Nothing Then
-            Mappings = New DRALENIA.BPDS.DataAccess.FieldMappings
+            Dim built As New DRALENIA.BPDS.DataAccess.FieldMappings
 
-            With Mappings
+            With built
                 .TableName = "V_USERLOCATIONS"
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("LocationId", "LocationID", True, "Integer", DRALENIA.BPDS.DataAccess.DataType.Int32, 4))
                 ' ClinicId and AgencyId use fixed-length ANSI columns of exactly 3 characters.
@@ -23,6 +23,7 @@ Public Class UserLocationMapping
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("UserId", "UserID", False, "String", DRALENIA.BPDS.DataAccess.DataType.AnsiStringFixedLength, 20))
                 .Add(New DRALENIA.BPDS.DataAccess.FieldMapping("CheckoutUser", "CheckoutUser", False, "String", DRALENIA.BPDS.DataAccess.DataType.AnsiStringFixedLength, 10))
             End With
+            Mappings = built
         End If
 
         Return Mappings
