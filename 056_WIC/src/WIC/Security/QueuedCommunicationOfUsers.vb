@@ -18,12 +18,16 @@ Public Class QueuedCommunicationOfUsers
 
     ' Methods
     Public Sub CommunicateChange(ByVal UserProfile As UserProfile)
-        If (Me.ConnectToExternalUserDatabase AndAlso Me.ConnectToExternalClientDatabase) Then
-            Me.CommunicateToExternalDatabase(UserProfile)
-        Else
+        Try
+            If (Me.ConnectToExternalUserDatabase AndAlso Me.ConnectToExternalClientDatabase) Then
+                Me.CommunicateToExternalDatabase(UserProfile)
+            Else
+                Me.CloseRemoteConnections()
+                Me.PlaceIntoLocalQueue(UserProfile)
+            End If
+        Finally
             Me.CloseRemoteConnections()
-            Me.PlaceIntoLocalQueue(UserProfile)
-        End If
+        End Try
     End Sub
 
     Public Sub CommunicateChange(ByVal User As User)
