@@ -25,6 +25,7 @@ Public Sub SetEBTHouseholdAccountStatusActive(ByVal householdID As String, ByVal
             Dim translator As New Translator
             translator.fromXML(elements, errorMessage)
             translator = Nothing
+            Throw New Exception(errorMessage)
         End If
     Else
         Dim om As New WIC.Participant.ParticipantManager
