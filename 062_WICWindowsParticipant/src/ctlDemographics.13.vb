@@ -582,6 +582,7 @@ Partial Public Class ctlDemographics
             .StartInfo.WindowStyle = ProcessWindowStyle.Normal
             .Start()
         End With
+        p.Close()
     End Sub
 #End Region
 
