@@ -1203,7 +1203,7 @@ Imports System.Xml
         If ContactCrossRefID > 0 Then
             arrResults = DirectCast(Me.mAddressesAndContacts.Contacts.Select("ContactCrossRefID = " & ContactCrossRefID.ToString()), Utilities.dsAddressesAndContacts.ContactsRow())
         Else
-            arrResults = DirectCast(Me.mAddressesAndContacts.Contacts.Select("TableName = '" & TableName & "' AND TableKey = '" & TableKey & "' AND AddressType = '" & ContactType & "'"), Utilities.dsAddressesAndContacts.ContactsRow())
+            arrResults = DirectCast(Me.mAddressesAndContacts.Contacts.Select("TableName = '" & TableName & "' AND TableKey = '" & TableKey & "' AND ContactType = '" & ContactType & "'"), Utilities.dsAddressesAndContacts.ContactsRow())
         End If
 
         ' Updates the first match only. Unlike the address version, TableName, TableKey and
