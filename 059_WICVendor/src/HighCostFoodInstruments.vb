@@ -125,7 +125,7 @@ Public Class HighCostFoodInstruments
             Dim sUser As String = "MONTHEND"
 
 
-            sqlCmd = "UPDATE " & DBQualifier & "VendorHighRisk V " & vbCrLf
+            sqlCmd = "UPDATE V " & vbCrLf
             sqlCmd &= "SET HighAvg = 'Y'" & vbCrLf
             sqlCmd &= ",ModifyUserID ='" & sUser & "'" & vbCrLf
             sqlCmd &= ",MODIFYDTTM = GETDATE()" & vbCrLf

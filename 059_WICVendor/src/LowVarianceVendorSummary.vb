@@ -295,7 +295,7 @@ Public Class LowVarianceVendorSummary
         Dim sCmd As String
         Try
             Dim mFiscalPeriod As String = "MONTHEND"
-            sCmd = "UPDATE " & DBQualifier & "VendorHighRisk V " & vbCrLf
+            sCmd = "UPDATE V " & vbCrLf
             sCmd &= "SET LoVar = 'Y'" & vbCrLf
             sCmd &= ",ModifyUserID ='" & mFiscalPeriod & "'" & vbCrLf
             sCmd &= ",MODIFYDTTM = GETDATE()" & vbCrLf
