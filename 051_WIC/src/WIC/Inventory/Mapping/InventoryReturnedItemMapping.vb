@@ -40,9 +40,8 @@ Public Class InventoryReturnedItemMapping
 
             .Add(New FieldMapping("InventoryReturnedItemId", "INVENTORYRETURNEDITEMID", True, "Int32", DataType.i_, 0, InventoryReturnedIdMapping))
             .Add(New FieldMapping("ProductId", "PRODUCTID", False, "Int32", DataType.i_, 0, FieldMapping.FieldTypeEnum.FK))
-            ' Tagged InsertDate like CreateDate, so it is handled as an insert timestamp rather
-            ' than a date the user enters.
-            .Add(New FieldMapping("ReturnedDate", "RETURNEDDATE", False, "Date", DataType.dt, 0, FieldMapping.FieldTypeEnum.InsertDate))
+            ' ReturnedDate is the date the user enters, stored as given.
+            .Add(New FieldMapping("ReturnedDate", "RETURNEDDATE", False, "Date", DataType.dt, 0))
             ' Notes allow 400 characters, RMANUMBER 25 and SERIALNBR 20.
             .Add(New FieldMapping("Notes", "NOTES", False, "String", DataType.s, 400))
             .Add(New FieldMapping("RManNumber", "RMANUMBER", False, "String", DataType.s, 25))
