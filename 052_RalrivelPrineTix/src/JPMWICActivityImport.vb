@@ -86,14 +86,14 @@ Public Class JPMWICActivityImport
                         End If
                         .Parameters.Clear()
                         ' On the first detail line only, the transaction begins and
-                        ' EBTWICACTIVITY rows whose ActivityFileName equals this file's name
-                        ' are deleted, so a reload replaces them. A rollback brings the
-                        ' deleted rows back.
+                        ' EBTWICACTIVITY and SumEbtWicActivity rows whose ActivityFileName
+                        ' equals this file's name are deleted, so a reload replaces them. A
+                        ' rollback brings the deleted rows back.
                         If Not inTransaction Then
                             .CommandText = "BEGIN TRANSACTION;"
                             .ExecuteNonQuery()
                             l1FileName = Path.GetFileName(mFilePath)
-                            .CommandText = "delete from  dbo.EBTWICACTIVITY where ActivityFileName=" & AddParameter(insertCmd, l1FileName)
+                            .CommandText = "delete from  dbo.EBTWICACTIVITY where ActivityFileName=" & AddParameter(insertCmd, l1FileName) & "; delete from  dbo.SumEbtWicActivity where ActivityFileName=" & AddParameter(insertCmd, l1FileName)
                             .ExecuteNonQuery()
                             .Parameters.Clear()
                             inTransaction = True
