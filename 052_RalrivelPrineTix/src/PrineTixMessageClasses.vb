@@ -204,6 +204,7 @@ Public Class QualatiaRequestBase
 
         mTRANCODE = QUALATIATransactionCode
         mTERMINAL_ID = computerName.PadRight(16)
+        USER_ID = userID
 
     End Sub
 
