@@ -61,7 +61,6 @@ Public Class HouseholdScheduleListItemMapping
                 .Add(New FieldMapping("LanguagePreferred", "LanguagePreferred", False, "String", DataType.nvarchar, 2))
                 .Add(New FieldMapping("Prescreeningcomments", "PrescreeningComments", False, "String", DataType.nvarchar, 0))
                 .Add(New FieldMapping("DateOfBirth", "DateOfBirth", False, "Date", DataType.Datetime, 0))
-                .Add(New FieldMapping("Wicstatuscode", "WicStatusCode", False, "String", DataType.nvarchar, 1))
                 .Add(New FieldMapping("WicStatus", "WicStatus", False, "String", DataType.nvarchar, 20))
             End With
 
