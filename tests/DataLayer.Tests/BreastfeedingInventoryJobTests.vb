@@ -173,6 +173,10 @@ Public Class BreastfeedingEquipmentInventoryJobTests
         Assert.Empty(manager.GetBPInventoryReportListItems({"010,012"}, "", "", Today.AddDays(-1), Today).Cast(Of BPInventoryReportListItem)())
         Dim stock = manager.GetInventoryInfo("P", "", "").InventoryReportListItems.Cast(Of InventoryReportListItem)().Single(Function(r) r.ProductId = 10)
         Assert.Equal({2, 0, 2, 1, 0}, {stock.UnitsOrdered, stock.UnitsReceived, stock.PendingReceipt, stock.UnitsConsigned, stock.UnitsOnHand})
+
+        ' frmManageOrders marks the order fully received on the day the pumps came in, three days ago.
+        manager.MarkFullItemReceived(order.OrderRequestId, Today.AddDays(-3), False)
+        Assert.Equal(Today.AddDays(-3), CDate(mServer.NewHelper().ExecuteScalar("SELECT RECEIVEDDATE FROM ORDERITEMRECEIVED WHERE ORDERREQUESTID = " & order.OrderRequestId)))
     End Sub
 
 End Class
