@@ -81,6 +81,13 @@ Public Class SystemAdminJobTests
         Assert.Equal(7L, New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber().GetNextSequenceNumber("APL"))
     End Sub
 
+    <Fact>
+    Public Sub AnEBTBatchFilesSequenceNumberResetLowerIsTheNextOne()
+        Call New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber().ResetSequenceNumber("VENDOR", 7)
+        Call New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber().ResetSequenceNumber("VENDOR", 3)
+        Assert.Equal(3L, New Ralrivel.PrineTix.QUALATIABatchFileSequenceNumber().GetNextSequenceNumber("VENDOR"))
+    End Sub
+
     ''' <summary>
     ''' Y5: a local nutrition-assessment question added to the agency's package as the question wizard adds it is saved
     ''' and read back with the package the questions window opens on.
