@@ -109,6 +109,16 @@ Public Class VendorListJobTests
         Assert.Equal(24, CInt(mServer.NewHelper().ExecuteScalar("SELECT ClosingTypeID FROM ClosingFollowupActivity WHERE OpeningTypeID = 3")))
     End Sub
 
+    ''' <summary>V12: Manage Corporate Parent Zones lists a vendor of the corporate parent among the vendors available to a zone.</summary>
+    <Fact>
+    Public Sub ACorporateParentsVendorIsAvailableToItsZones()
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, CORPORATEPARENTID) VALUES ('000251', 'Spruce Market', '3', 91)")
+
+        Dim available = New VendorServicesAgent().GetAllVendorsWithZones(91, 0)
+
+        Assert.NotNull(available.VendorZone.FindByVendorId("000251"))
+    End Sub
+
     ''' <summary>VF3: a vendor's price list (as the online price survey keeps it) is read with its items' prices.</summary>
     <Fact>
     Public Sub AVendorsPriceListIsReadWithItsPrices()
