@@ -485,6 +485,20 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("104 10 12 83.33 240 270 88.89", String.Join(" ", row("RedeemedVenId"), row("QtyFI"), row("QTYALL"), row("QtyPercentage"), row("DollarFIType"), row("DollarAll"), row("DollarPercentage")))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Low Variance Vendor Summary leaves out a pharmacy (Capital Pharmacy, store type 2).</summary>
+    <Fact>
+    Public Sub TheLowVarianceSummaryLeavesOutAPharmacy()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTTYPE (FOODINSTRUMENTTYPE, LOWVAR) VALUES ('97P', 'Y')")
+        For i As Integer = 1 To 10
+            central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (" & (97100 + i) & ", 70001, '971000" & i.ToString("00") & "', '97P', 24, '2024-04-" & (i + 5).ToString("00") & "', '103', 2)")
+        Next
+        Dim data As Object = New WIC.Reporting.ReportData
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetLowVarianceVendorSummaryReportData(WIC.ServiceAgents.VendorServices.InvokedFromTypeEnum.UserInterface, 4, 2024), data)
+
+        Assert.DoesNotContain(CType(data, WIC.Reporting.ReportData).GetReportData().Tables("LowVarVndrSum_ttx").Rows.Cast(Of DataRow)(), Function(r) CStr(r("RedeemedVenId")) = "103")
+    End Sub
+
     ''' <summary>VendorList > Vendor Reports > Vendor Activity Summary: an enrolled vendor's instruments paid in the month of the
     ''' From date are summed under the vendor (059 VendorActivitySummary takes the vendor's latest status change).</summary>
     <Fact>
