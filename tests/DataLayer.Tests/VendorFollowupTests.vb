@@ -31,6 +31,24 @@ Public Class VendorFollowupTests
         Assert.Equal(given, noRow.ActionDate)
     End Sub
 
+    ''' <summary>An activity edited by another staff member carries the editor and the time of the edit as its modify stamps.</summary>
+    <Fact>
+    Public Sub AnEditedActivityIsStampedWithItsEditorAndTime()
+        Dim saved = New VendorServicesAgent().SaveFollowupActivity(NewActivity(FollowupActivitiesTypeEnum.LetterSent, Date.Today))
+        saved.Description = "Second letter"
+        Dim before = Threading.Thread.CurrentPrincipal
+        Threading.Thread.CurrentPrincipal = New Security.Principal.GenericPrincipal(New Security.Principal.GenericIdentity("clinic2"), Nothing)
+        Try
+            Call New VendorServicesAgent().SaveFollowupActivity(saved)
+        Finally
+            Threading.Thread.CurrentPrincipal = before
+        End Try
+
+        Dim row = mServer.NewHelper().ExecuteDataSet("SELECT MODIFYUSERID, MODIFYDTTM, CREATEDTTM FROM FOLLOWUPACTIVITY WHERE FOLLOWUPACTIVITYID = " & saved.FollowUpActivityId).Tables(0).Rows(0)
+        Assert.Equal("CLINIC2", row("MODIFYUSERID"))
+        Assert.True(CDate(row("MODIFYDTTM")) > CDate(row("CREATEDTTM")))
+    End Sub
+
     Private Shared Function NewActivity(ByVal type As FollowupActivitiesTypeEnum, ByVal actionDate As Date) As FollowupActivity
         Dim fa As New FollowupActivity
         fa.VendorId = "V00001"
