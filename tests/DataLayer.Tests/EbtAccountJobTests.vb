@@ -147,4 +147,21 @@ Public Class EbtAccountJobTests
         Assert.Equal(4L, CLng(central.ExecuteScalar("SELECT i.ITEMQUANTITY FROM FOODINSTRUMENTITEM i JOIN FOODINSTRUMENT f ON f.FOODINSTRUMENTID = i.FOODINSTRUMENTID JOIN FOODINSTRUMENTSET s ON s.FOODINSTRUMENTSETID = f.FOODINSTRUMENTSETID WHERE s.STATEWICID = '30000041'")))
     End Sub
 
+    ''' <summary>
+    ''' F2 Demographics of an EBT household (062 ctlDemographics): the account is loaded from the household as it is
+    ''' (LoadFromSpirit), the household phone is cleared, and the save's check against the account (CheckForQUALATIAChanges)
+    ''' reports the change with the phone sent as 0.
+    ''' </summary>
+    <Fact>
+    Public Sub AClearedHouseholdPhoneIsReportedAsAChangeAndSentAsZero()
+        Dim account As New WIC.Participant.EBTHouseholdAccount(New WIC.Participant.dsEBTHouseholdAccount(), "vm")
+        account.LoadFromSpirit("30000005", WIC.Common.Utilities.EBTHouseholdAccountActionCode.PrimaryCardholder, "5555550177", "Evan", "", "Park", "7 Oak Street", "", "Capital City", "ZZ", "99002", #4/10/2023#, "012", "E"c)
+        Dim participant As New WIC.Participant.Participant()
+        participant.Household = New WIC.Participant.Household With {.Telephone1 = "", .MailAddress = "7 Oak Street", .MailCity = "Capital City", .MailState = "ZZ", .MailZip = "99002"}
+        participant.Member = New WIC.Participant.Member With {.FirstName = "Evan", .MiddleInitial = "", .LastName = "Park", .DateOfBirth = #4/10/2023#, .ClinicId = "012"}
+
+        Assert.True(account.CheckForQUALATIAChanges(participant, WIC.Common.Utilities.EBTHouseholdAccountCardholderOwner.LocalParticipant, WIC.Common.Utilities.EBTHouseholdAccountCardholderOwner.LocalParticipant))
+        Assert.Equal(0L, account.DataSet.EBTAccount(0).PhoneNumber)
+    End Sub
+
 End Class
