@@ -100,4 +100,25 @@ Public Class HealthInformationJobTests
         Assert.Equal(someoneSmokes.ExternalID, household.SmokingEnvironmentCode.Trim())
     End Sub
 
+    ''' <summary>Immunizations (062 frmImmunization) of an infant with a DTaP dose recorded without a dose number: Add
+    ''' numbers her next DTaP dose from the numbered ones.</summary>
+    <Fact>
+    Public Sub TheNextDoseOfAVaccineIsNumberedWhenAnotherDoseHasNoNumber()
+        AddMotherAndInfant("10060021", "20060021", "20060022", Today.AddMonths(-4))
+        Exec("INSERT INTO IMMUNIZATIONDOSE (IMMUNIZATIONDOSEID, STATEWICID, SERIESID, VACCINEID, RECEIVEDDATE, VACCINEDOSE, SERIESDOSE, CREATEUSERID, CREATEDTTM) VALUES (6021, '20060022', 'DTAP', 'DTaP', '{0:yyyy-MM-dd}', '1', 1, 'setup', '2026-01-05'), (6022, '20060022', 'DTAP', 'DTaP', '{1:yyyy-MM-dd}', NULL, NULL, 'setup', '2026-01-05')", Today.AddMonths(-2), Today.AddMonths(-1))
+        Dim infant = Instance.ParticipantServicesAgent().GetParticipant("20060022")
+
+        Assert.Equal(2, infant.ImmunizationDoseItems.GetNextVaccineDose(New Vaccine With {.SeriesId = "DTAP", .VaccineId = "DTaP"}))
+    End Sub
+
+    ''' <summary>Health Information of an infant whose recorded mother has no member here (062 ctlHealthInformation
+    ''' GetMotherGestationalInfo): looking her up gives an empty participant, with no infants to match.</summary>
+    <Fact>
+    Public Sub LookingUpAMotherWithNoMemberGivesAnEmptyParticipant()
+        Dim mother = Instance.ParticipantServicesAgent().GetParticipant("20060031")
+
+        Assert.Null(mother.Member)
+        Assert.Null(mother.PostPartumInfants)
+    End Sub
+
 End Class
