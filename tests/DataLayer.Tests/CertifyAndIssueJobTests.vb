@@ -195,6 +195,21 @@ Public Class CertifyJobTests
         End Using
     End Sub
 
+    ''' <summary>A pregnant woman already high risk who is given a high-risk factor (AssignRiskFactors) stays high risk.</summary>
+    <Fact>
+    Public Sub AMemberAlreadyHighRiskStaysHighRiskWhenAHighRiskFactorIsAssigned()
+        AddHousehold("10000051")
+        AddMember("20000051", "10000051", "Ann", Today.AddYears(-30), "P")
+        StartCertification("20000051", "P")
+        Exec("UPDATE MEMBER SET HIGHRISK = 'Y' WHERE STATEWICID = '20000051'")
+        Dim highRisk = RiskFactor("201", "1", False)
+        highRisk.IsHighRisk = True
+
+        Instance.ParticipantServicesAgent().AssignRiskFactors("20000051", New RiskFactorReferences From {highRisk})
+
+        Assert.Equal("Y", mServer.NewHelper().ExecuteScalar("SELECT HIGHRISK FROM MEMBER WHERE STATEWICID = '20000051'"))
+    End Sub
+
 End Class
 
 ''' <summary>
