@@ -278,4 +278,12 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({"Ana Rivera 4 Oak Road Pregnant", "Lee Moss 9 Pine Lane Pregnant"}, participants.Select(Function(p) p.Member.FirstName & " " & p.Member.LastName & " " & p.Household.Address & " " & ParticipantUtils.GetWicStatusDescription(p.Member.WicStatusCode)))
     End Sub
 
+    ''' <summary>F1 Diet Intake (062 frmDietIntakeContact) takes the age category whose range holds her age.</summary>
+    <Fact>
+    Public Sub TheDietIntakeAgeCategoryIsTheOneWhoseRangeHoldsTheAge()
+        Exec("INSERT INTO DIAGECATEGORY (DIAGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE) VALUES (9061, 'I', 'Infant 6-12 months', 'M', 6, 12, 1)")
+
+        Assert.Equal(9061, Instance.ParticipantServicesAgent().GetDietIntakeAgeCategory("I", "M", 7).AgeCategoryId)
+    End Sub
+
 End Class
