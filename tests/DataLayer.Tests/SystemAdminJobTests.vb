@@ -38,6 +38,12 @@ Public Class SystemAdminJobTests
         Assert.False(String.IsNullOrEmpty(listed(0).ApplicationEnd))
     End Sub
 
+    <Fact>
+    Public Sub TheSystemRolesAreListed()
+        Dim roles As Roles = New SecurityManager().GetSystemRoles()
+        Assert.Equal({"Clinic Administrator", "Clinic Aide"}, roles.Cast(Of Role)().Select(Function(r) r.Name).OrderBy(Function(n) n).ToArray())
+    End Sub
+
     ''' <summary>Logging off the other users of a clinic ends their sessions, and the manager's next call still works.</summary>
     <Fact>
     Public Sub LoggingOffTheOtherUsersOfAClinicEndsTheirSessionsAndTheManagerGoesOn()
