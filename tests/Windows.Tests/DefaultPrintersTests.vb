@@ -30,4 +30,23 @@ Public Class DefaultPrintersTests
         End Try
     End Sub
 
+    ''' <summary>The clinic a user picks at check-out (062 ContextMenu saves it in a new UserSettings as the user's default
+    ''' location) is what a new SettingsManager reads back for that user.</summary>
+    <Fact>
+    Public Sub TheClinicChosenIsReadBackAsTheUsersDefaultLocation()
+        Dim file As String = Path.Combine(Path.GetDirectoryName(GetType(SettingsManager).Assembly.Location), "defaultSettings.xml")
+        Dim saved As Byte() = If(IO.File.Exists(file), IO.File.ReadAllBytes(file), Nothing)
+        Try
+            Dim chosen As New UserSettings With {.UserName = "nurse8"}
+            chosen.DefaultSettings.ClinicAppDefaultLocation.AgencyId = "010"
+            chosen.DefaultSettings.ClinicAppDefaultLocation.ClinicId = "011"
+            Call New SettingsManager().SaveSettings(chosen)
+
+            Dim readBack As LocationSetting = New SettingsManager().GetSettings("nurse8").DefaultSettings.ClinicAppDefaultLocation
+            Assert.Equal(("010", "011"), (readBack.AgencyId, readBack.ClinicId))
+        Finally
+            If saved Is Nothing Then IO.File.Delete(file) Else IO.File.WriteAllBytes(file, saved)
+        End Try
+    End Sub
+
 End Class
