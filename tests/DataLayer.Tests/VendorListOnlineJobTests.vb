@@ -549,6 +549,23 @@ Public Class VendorListOnlineJobTests
         Assert.Equal("Fresh Foods Group", mServices.NewCentralHelper().ExecuteScalar("SELECT NAME FROM CORPORATEPARENT WHERE CORPORATEPARENTID = " & saved.CorporateParentId))
     End Sub
 
+    ''' <summary>V12: an authorized agent and a mailing address with a second line, added to the shipped corporate parent, are
+    ''' saved with it and there when it is opened again.</summary>
+    <Fact>
+    Public Sub AnAgentAndAMailingAddressAddedToACorporateParentAreSavedWithIt()
+        Dim parent = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetCorporateParent(1), GetType(CorporateParent)), CorporateParent)
+        parent.AddOrUpdateAContact(0, "CorpPrnt", "1", "AuthAgent", 0, "", "", "Ann", "", "Lee", "")
+        Dim address = parent.GetMailingAddress()
+        address.TableName = "CorpPrnt" : address.TableKey = "1" : address.AddressType = "Mail"
+        address.Address1 = "1 Market Square" : address.Address2 = "Suite 5" : address.City = "Capital City" : address.StateCd = "ZZ" : address.ZIPCode = "990011234"
+        parent.AddOrUpdateAnAddress(address)
+        ServiceInstance.VendorServices().SaveCorporateParent(WIC.Common.Utilities.FromObjectToXML(parent))
+
+        Dim opened = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetCorporateParent(1), GetType(CorporateParent)), CorporateParent)
+        Assert.Equal("Lee", Assert.Single(opened.GetContacts("AuthAgent")).LastName)
+        Assert.Equal(("1 Market Square", "Suite 5"), (opened.GetMailingAddress().Address1, opened.GetMailingAddress().Address2))
+    End Sub
+
     ''' <summary>V8: Reassess Peer Groups (frmPeerGroupReassessment) suggests for a vendor the peer group whose assessment range
     ''' its sales fall in, and OK moves it there.</summary>
     <Fact>
