@@ -55,6 +55,30 @@ Public Class BusinessRulesTests
         Assert.False(WIC.LocalCache.BusinessRules.IsExternalSearchEnabled())
     End Sub
 
+    ''' <summary>A state whose rules have no CAPTURETRIBE row asks for no tribe.</summary>
+    <Fact>
+    Public Sub WithoutATribeRuleNoTribeIsAskedFor()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("DELETE FROM STATEBUSINESSRULES WHERE CATEGORYID = 'CAPTURETRIBE'")
+        Try
+            Assert.False(WIC.LocalCache.BusinessRules.GetCaptureTribe())
+        Finally
+            helper.ExecuteNonQuery("INSERT INTO STATEBUSINESSRULES (CATEGORYID, VALUE, DESCRIPTION) VALUES ('CAPTURETRIBE', 'N', 'No tribe is asked')")
+        End Try
+    End Sub
+
+    ''' <summary>A blank batch-issuance look-ahead is its default of 20 days.</summary>
+    <Fact>
+    Public Sub ABlankBatchIssuanceLookAheadIsTwentyDays()
+        Dim helper = mServer.NewHelper()
+        helper.ExecuteNonQuery("UPDATE STATEBUSINESSRULES SET VALUE = '' WHERE CATEGORYID = 'BatchIssuanceLdtuLookAheadDays'")
+        Try
+            Assert.Equal(20, WIC.LocalCache.BusinessRules.BatchIssuanceLdtuLookAheadDays())
+        Finally
+            helper.ExecuteNonQuery("UPDATE STATEBUSINESSRULES SET VALUE = '20' WHERE CATEGORYID = 'BatchIssuanceLdtuLookAheadDays'")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub APostpartumCertificationRunsSixMonthsToTheMonthEndAndStopsBeforeTheWeekend()
         Dim participant As New Participant()
