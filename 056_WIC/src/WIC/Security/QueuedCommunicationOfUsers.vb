@@ -22,7 +22,6 @@ Public Class QueuedCommunicationOfUsers
             If (Me.ConnectToExternalUserDatabase AndAlso Me.ConnectToExternalClientDatabase) Then
                 Me.CommunicateToExternalDatabase(UserProfile)
             Else
-                Me.CloseRemoteConnections()
                 Me.PlaceIntoLocalQueue(UserProfile)
             End If
         Finally
