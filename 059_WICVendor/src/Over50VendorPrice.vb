@@ -33,8 +33,8 @@ Public Class Over50VendorPrice
             Else
                 BuildDates()
             End If
-            mReportData.SetReportParameters(CreateReportParameters)
             ReportHeading = BusinessRules.GetReportHeading()
+            mReportData.SetReportParameters(CreateReportParameters)
 
             mReportData.SetReportData(GetDataset)
 
