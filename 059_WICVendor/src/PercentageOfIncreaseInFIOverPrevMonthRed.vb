@@ -423,7 +423,7 @@ Public Class PercentageOfIncreaseInFIOverPrevMonthRed
         ' group to be numeric text.
         Try
             'get the data
-            ds = DBHelper.ExecuteDataSet("SELECT * FROM " & mTempTableName & " order by cast(Peergroup as int) ,VendorId ")
+            ds = DBHelper.ExecuteDataSet("SELECT * FROM " & DBQualifier & mTempTableName & " order by cast(Peergroup as int) ,VendorId ")
 
             'now format the data the way we need it
             Dim dsReturn As New DataSet
