@@ -170,7 +170,7 @@ Public Class PrepaymentEditCostSaving : Inherits VendorReportingBase
                     sSQL &= " FROM " & vbNewLine
                     sSQL &= "PeerGroup  PG " & vbNewLine
                     sSQL &= " ,FoodInstrument FI " & vbNewLine
-                    sSQL &= " ,FOODINSTRUMENTREJECTION FR " & vbNewLine
+                    sSQL &= " ,(SELECT DISTINCT FOODINSTRUMENTID FROM FOODINSTRUMENTREJECTION) FR " & vbNewLine
                     sSQL &= " ,(SELECT FDI.FOODINSTRUMENTID" & vbNewLine
                     sSQL &= " ,SUM(PH.MaxPrice) AS Maximum_Amount " & vbNewLine
                     sSQL &= " FROM " & vbNewLine
