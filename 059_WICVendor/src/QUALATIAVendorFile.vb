@@ -82,6 +82,7 @@ Public Class QUALATIAVendorFile
         fileContents.Append("".PadRight(312, " ") & "0000")
         fileContents.Append(vbCrLf)
         Dim i As Integer
+        Dim detailCount As Integer = 0
         For i = 0 To mDS.VendorFile.Rows.Count - 1
             With mDS.VendorFile(i)
                 ' Rows with a null deactivation date are not written.
@@ -103,6 +104,7 @@ Public Class QUALATIAVendorFile
 
                     fileContents.Append("0000")
                     fileContents.Append(vbCrLf)
+                    detailCount += 1
                 End If
             End With
         Next
@@ -111,8 +113,8 @@ Public Class QUALATIAVendorFile
         ' it.
         fileContents.Append("TR" & FixLength(transactionType, 8) & mtransactionDateTime & "{CTLNM}")
 
-        ' The count is of every VendorFile row, including rows skipped above.
-        fileContents.Append(mDS.VendorFile.Rows.Count.ToString.PadLeft(6, "0") & "".PadRight(308, " ") & "0000")
+        ' The count is of the detail lines written above.
+        fileContents.Append(detailCount.ToString.PadLeft(6, "0") & "".PadRight(308, " ") & "0000")
 
         Return fileContents.ToString
     End Function
