@@ -130,7 +130,7 @@ Public Class RedemptionChange
             mySQLString = mySQLString & ",NOOFFI_REPORT_MONTH.PeerGroup AS PeerGroup" & vbCrLf
             mySQLString = mySQLString & ",NOOFFI_REPORT_MONTH.NUMBEROFFI AS NUMBEROFFI" & vbCrLf
             mySQLString = mySQLString & ",NOOFFI_3_MONTH_PRIOR.NUMBEROFFI_3_MONTH_PRIOR AS NUMBEROFFI_3_MONTH_PRIOR" & vbCrLf
-            mySQLString = mySQLString & ",ROUND(((NOOFFI_REPORT_MONTH.NUMBEROFFI/NOOFFI_3_MONTH_PRIOR.NUMBEROFFI_3_MONTH_PRIOR)-1)*100,2) AS DIFFFI" & vbCrLf
+            mySQLString = mySQLString & ",ROUND(((1.0*NOOFFI_REPORT_MONTH.NUMBEROFFI/NOOFFI_3_MONTH_PRIOR.NUMBEROFFI_3_MONTH_PRIOR)-1)*100,2) AS DIFFFI" & vbCrLf
             mySQLString = mySQLString & ",ROUND(NOOFFI_REPORT_MONTH.VALUEOFFI,2) AS VALUEOFFI" & vbCrLf
             mySQLString = mySQLString & ",ROUND(NOOFFI_3_MONTH_PRIOR.VALUEOFFI_3_MONTH_PRIOR,2) AS VALUEOFFI_3_MONTH_PRIOR" & vbCrLf
             mySQLString = mySQLString & ",ROUND(((NOOFFI_REPORT_MONTH.VALUEOFFI/NOOFFI_3_MONTH_PRIOR.VALUEOFFI_3_MONTH_PRIOR)-1)*100,2) AS DIFFFIVALUE" & vbCrLf
@@ -191,14 +191,14 @@ Public Class RedemptionChange
             mySQLString = mySQLString & " AND SH.DateOfChange < DateADD(month, -6,'" & Me.StartDate & "')) " & vbCrLf
             mySQLString = mySQLString & " And Not Exists " & vbCrLf
             mySQLString = mySQLString & "(SELECT " & vbCrLf
-            mySQLString = mySQLString & " V.VendorID" & vbCrLf
+            mySQLString = mySQLString & " V2.VendorID" & vbCrLf
             mySQLString = mySQLString & " FROM " & vbCrLf
-            mySQLString = mySQLString & "v_Vendor V " & vbCrLf
-            mySQLString = mySQLString & ",StatusHistory SH" & vbCrLf
+            mySQLString = mySQLString & "v_Vendor V2 " & vbCrLf
+            mySQLString = mySQLString & ",StatusHistory SH2" & vbCrLf
             mySQLString = mySQLString & " WHERE " & vbCrLf
-            mySQLString = mySQLString & " V.VendorID = SH.VendorID" & vbCrLf
-            mySQLString = mySQLString & " AND (SH.Status IN (4,5,6)" & vbCrLf
-            mySQLString = mySQLString & " AND SH.DateOfChange BETWEEN DateADD(month, -6,'" & Me.StartDate & "') AND '" & Me.EndDate & "')))TV" & vbCrLf
+            mySQLString = mySQLString & " V2.VendorID = SH2.VendorID AND V2.VendorID = V.VendorID" & vbCrLf
+            mySQLString = mySQLString & " AND (SH2.Status IN (4,5,6)" & vbCrLf
+            mySQLString = mySQLString & " AND SH2.DateOfChange BETWEEN DateADD(month, -6,'" & Me.StartDate & "') AND '" & Me.EndDate & "')))TV" & vbCrLf
             mySQLString = mySQLString & " WHERE " & vbCrLf
             mySQLString = mySQLString & " TV.VendorID=V.VendorID" & vbCrLf
             mySQLString = mySQLString & " AND V.VendorID=NOOFFI_REPORT_MONTH.VendorID" & vbCrLf
@@ -207,7 +207,7 @@ Public Class RedemptionChange
             mySQLString = mySQLString & " AND NOOFFI_REPORT_MONTH.VendorID=NOOFFI_REPORT_MONTH.VendorID" & vbCrLf
             mySQLString = mySQLString & " AND NOOFFI_REPORT_MONTH.LOCALAGENCYID=NOOFFI_3_MONTH_PRIOR.LOCALAGENCYID" & vbCrLf
             mySQLString = mySQLString & " AND NOOFFI_REPORT_MONTH.VendorID=NOOFFI_3_MONTH_PRIOR.VendorID" & vbCrLf
-            mySQLString = mySQLString & " AND ROUND(((NOOFFI_REPORT_MONTH.NUMBEROFFI/NOOFFI_3_MONTH_PRIOR.NUMBEROFFI_3_MONTH_PRIOR)-1)*100,2) > " & mVendorRedemptionLimit & vbCrLf
+            mySQLString = mySQLString & " AND ROUND(((1.0*NOOFFI_REPORT_MONTH.NUMBEROFFI/NOOFFI_3_MONTH_PRIOR.NUMBEROFFI_3_MONTH_PRIOR)-1)*100,2) > " & mVendorRedemptionLimit & vbCrLf
             mySQLString = mySQLString & " AND ROUND(((NOOFFI_REPORT_MONTH.VALUEOFFI/NOOFFI_3_MONTH_PRIOR.VALUEOFFI_3_MONTH_PRIOR)-1)*100,2) > " & mVendorRedemptionLimit & vbCrLf
             mySQLString = mySQLString & " ORDER BY " & vbCrLf
             mySQLString = mySQLString & " NOOFFI_REPORT_MONTH.LOCALAGENCYID," & vbCrLf
@@ -490,8 +490,9 @@ Public Class RedemptionChange
             End While
 
         Catch ex As Exception
+            Throw ex
         Finally
-            If Not oSql.IsClosed Then
+            If oSql IsNot Nothing AndAlso Not oSql.IsClosed Then
                 oSql.Close()
             End If
 
