@@ -168,7 +168,7 @@ Public Class SmallVolumeVendors : Inherits VendorReportingBase
             ' the threshold, a threshold above 100 could produce counts that do not fit. These
             ' widths must not exceed the MaxLength values set in GetDataset.
             strSQL.Append(TempTabCountP + Space(1) + "VARCHAR(2), ")
-            strSQL.Append(TempTabCountFI + Space(1) + "VARCHAR(3), ")
+            strSQL.Append(TempTabCountFI + Space(1) + "VARCHAR(10), ")
             strSQL.Append(TempTabRedeemedAmount + Space(1) + "VARCHAR(15)) ")
 
 
@@ -424,7 +424,7 @@ Public Class SmallVolumeVendors : Inherits VendorReportingBase
             col = New DataColumn
             col.ColumnName = TempTabCountFI
             col.DataType = GetType(String)
-            col.MaxLength = 3
+            col.MaxLength = 10
             dtTable.Columns.Add(col)
 
             col = New DataColumn
