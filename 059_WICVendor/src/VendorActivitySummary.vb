@@ -75,8 +75,8 @@ Public Class VendorActivitySummary
             CreateTable(BuildTempTable())
             'Inserts the Records into the Temp Table
             InsertRecords()
-            mReportData.SetReportParameters(CreateReportParameters())
             ReportHeading = WIC.LocalCache.BusinessRules.GetReportHeading()
+            mReportData.SetReportParameters(CreateReportParameters())
             mReportData.SetReportData(GetDataset())
 
         Catch ex As Exception
@@ -528,11 +528,11 @@ Public Class VendorActivitySummary
 
 
         Try
-            ' DBNull, empty text and the text "1/1/1900" are all written as SQL NULL, not as a
-            ' date.
+            ' DBNull, empty text and the text "1/1/1900" or "01/01/1900" are all written as SQL
+            ' NULL, not as a date.
             If InputString Is DBNull.Value Then Return "NULL"
             If CStr(InputString) = String.Empty Then Return "NULL"
-            If Trim(CStr(InputString)) = "1/1/1900" Then Return "NULL"
+            If Trim(CStr(InputString)) = "1/1/1900" OrElse Trim(CStr(InputString)) = "01/01/1900" Then Return "NULL"
 
             Dim DateValue As Date
 
