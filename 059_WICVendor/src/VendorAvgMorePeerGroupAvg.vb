@@ -72,11 +72,11 @@ Public Class VendorAvgMorePeerGroupAvg
                 UpdateVendorHighRisk()
             End If
 
-            'Pass the Report Parameters to the report (with data)
-            mReportData.SetReportParameters(CreateReportParameters)
-
             'Get the Report Heading
             ReportHeading = WIC.LocalCache.BusinessRules.GetReportHeading
+
+            'Pass the Report Parameters to the report (with data)
+            mReportData.SetReportParameters(CreateReportParameters)
 
             'Pass the datset to the report
             mReportData.SetReportData(GetDataset)
