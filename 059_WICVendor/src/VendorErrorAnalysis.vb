@@ -238,12 +238,12 @@ Public Class VendorErrorAnalysis
             ' Instruments with no vendor are grouped under '000000' instead of a null key.
             mSelectCommand += " (SELECT Isnull(FI.VENDORID,'000000') AS VENDORID," & vbCrLf
             mSelectCommand += " FI.FOODINSTRUMENTID, " & vbCrLf
-            mSelectCommand += " SUM(FI.PaidAmt) AS DOLLARSPROCESSED," & vbCrLf
+            mSelectCommand += " MAX(FI.PaidAmt) AS DOLLARSPROCESSED," & vbCrLf
             ' The counts are taken after the join to FoodInstrumentRejection. An instrument
-            ' with two rejection rows therefore counts as 2 here, and its PaidAmt is added
-            ' twice into DOLLARSPROCESSED.
-            mSelectCommand += " COUNT(FI.FOODINSTRUMENTID) AS NUMBERPROCESSED, " & vbCrLf
-            mSelectCommand += " SUM(CASE WHEN (FI.Rejected = 'Y') THEN 1 " & vbCrLf
+            ' with two rejection rows still counts once here, and its PaidAmt is taken
+            ' once into DOLLARSPROCESSED.
+            mSelectCommand += " COUNT(DISTINCT FI.FOODINSTRUMENTID) AS NUMBERPROCESSED, " & vbCrLf
+            mSelectCommand += " MAX(CASE WHEN (FI.Rejected = 'Y') THEN 1 " & vbCrLf
             mSelectCommand += "          ELSE 0 " & vbCrLf
             mSelectCommand += " END ) AS NUMBERREJECTED " & vbCrLf
 
