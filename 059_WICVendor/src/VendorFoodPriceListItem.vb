@@ -187,13 +187,13 @@ Public Class VendorFoodPriceListItem
     Public ReadOnly Property MaxPercentValue() As Double
         Get
             ' Double.MinValue again marks an empty or unparsable value.
-            If String.IsNullOrEmpty(Me.mMaxPercent) Then
+            If String.IsNullOrEmpty(Me.MaxPercent) Then
                 Return Double.MinValue
             End If
 
             Dim dMax As Double
             Try
-                Dim sMax As String = Me.mMaxPercent.Replace("%", "")
+                Dim sMax As String = Me.MaxPercent.Replace("%", "")
                 dMax = Double.Parse(sMax)
 
             Catch ex As Exception
