@@ -43,7 +43,7 @@ Public Class VendorGeographicalAreas
 
         Try
             'Sanitize token:
-            Name = Name.Replace("'", "''").Replace("""", """""")
+            Name = Name.Replace("'", "''")
 
             Dim sFilterString As String = _
                 dsVGA.CustomAreas.NAMEColumn.ColumnName & " = '" & Name & "'"
