@@ -208,9 +208,10 @@ Public Class VendorInfos
     ''' SQL relationships.
     ''' </summary>
     Public Sub Compact()
-        Dim addressesTemp As BusinessObjectCollection = CType(Me.GetType().Assembly.CreateInstance(Me.GetType().FullName), BusinessObjectCollection)
-        For Each obj As BusinessObject In Me
-            If obj.PropertyValuesHaveChanged OrElse obj.IsNew Then
+        Dim addressesTemp As New System.Collections.ArrayList()
+        For Each obj As Object In Me
+            Dim bo As BusinessObject = TryCast(obj, BusinessObject)
+            If bo Is Nothing OrElse bo.PropertyValuesHaveChanged OrElse bo.IsNew Then
                 addressesTemp.Add(obj)
             End If
         Next
