@@ -45,6 +45,7 @@ Public Class VendorListItem
         mStoreTypeId = 0
 
         mEmail = ""
+        mFaxNumber = ""
         mPeerGroup = ""
         mCorporateParent = ""
         mPhysicalStateCode = ""
