@@ -280,7 +280,6 @@ Partial Public Class VendorManager
             End If
             Return tmpViolations
         Catch ex As Exception
-            Me.DBHelper.RollbackTrans()
             Throw ex
         Finally
             If (Not Me.DBHelper.inTransaction AndAlso _
