@@ -348,7 +348,11 @@ Partial Public Class VendorManager
             Else
                 'Updating existing event and visit
                 event_app.EventId = monitoringVisit.MonitoringVisitId
-                DBHelper.Save(monitoringVisit)
+                ' event_app is new (saving it would insert a second event), so the stored one is updated.
+                Dim storedEvent As VendorEvent = GetEvent(event_app.EventId)
+                storedEvent.StartDate = startDate
+                storedEvent.Description = description
+                SaveVendorEventWithUserIDFix(storedEvent)
                 monitoringVisit.MonitoringVisitId = event_app.EventId
                 DBHelper.Save(monitoringVisit)
 
@@ -411,6 +415,10 @@ Partial Public Class VendorManager
                             ' points. That copy is only written when it differs from the visit's
                             ' value.
                             If vf.SanctionPoints <> visitViolation.SanctionPoints Then
+                                ' The event total moves by the change (SaveViolation adds, DeleteEventFollowup subtracts).
+                                storedEvent = GetEvent(event_app.EventId)
+                                storedEvent.SanctionPoints += visitViolation.SanctionPoints - vf.SanctionPoints
+                                SaveVendorEventWithUserIDFix(storedEvent)
                                 vf.SanctionPoints = visitViolation.SanctionPoints
                                 DBHelper.Save(vf)
                             End If
