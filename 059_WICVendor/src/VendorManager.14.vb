@@ -128,6 +128,7 @@ Partial Public Class VendorManager
             Else
                 'Update Monitoring Visit
                 fa.FollowUpActivityId = monitoringVisit.MonitoringVisitId
+                fa.FollowupActivities = largeList
 
                 DBHelper.Save(monitoringVisit)
                 monitoringVisit.MonitoringVisitId = fa.FollowUpActivityId
@@ -460,6 +461,7 @@ Partial Public Class VendorManager
             sqlUpdateHistory.Append("       PeerGroupFoodItem A " & vbCrLf)
             sqlUpdateHistory.Append(" WHERE H.PeerGroup = " & peerGroupCode & " " & vbCrLf)
             sqlUpdateHistory.Append("   AND H.DistributionItemId = A.DistributionItemId " & vbCrLf)
+            sqlUpdateHistory.Append("   AND H.PeerGroup = A.PeerGroup " & vbCrLf)
             sqlUpdateHistory.Append("   AND H.ChangeDtTime = '" & PeerDate & "' " & vbCrLf)
 
             DBHelper.ExecuteNonQuery(sqlUpdateHistory.ToString)
