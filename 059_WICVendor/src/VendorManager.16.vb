@@ -29,11 +29,11 @@ Partial Public Class VendorManager
                 Dim _effectiveDateTime As DateTime
 
                 ' Adding 8 hours to midnight never changes the calendar day. Only the date part
-                ' survives ToShortDateString, written in the current culture's short date format.
+                ' survives, written as yyyy-MM-ddT00:00:00, which the server reads the same under any date setting.
                 _effectiveDateTime = Today.AddHours(8)
 
 
-                _EffectiveDate = _effectiveDateTime.ToShortDateString()
+                _EffectiveDate = _effectiveDateTime.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture)
 
                 _peerGroupFoodPriceItems = New PeerGroupFoodInstrumentPriceItems
                 _filters = New Filters()
@@ -52,7 +52,7 @@ Partial Public Class VendorManager
                     ' Subtracting 8 hours from midnight lands on the previous day, so this path
                     ' moves the effective date back one day.
                     _effectiveDateTime = Today.AddHours(-8)
-                    _EffectiveDate = _effectiveDateTime.ToShortDateString()
+                    _EffectiveDate = _effectiveDateTime.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture)
                 End If
                 ' For each food instrument type and peer group whose current price row takes
                 ' effect after the effective date, this picks the history row with the highest
@@ -460,11 +460,13 @@ Partial Public Class VendorManager
     End Function
 
     Public Sub DeleteReturnedCheckBundle(ByVal foodCheckBundles As ReturnedCheckBundles)
+        Dim ownTransaction As Boolean = Not DBHelper.inTransaction
         Try
             Dim _checkbundle As ReturnedCheckBundle
             Dim _event As VendorEvent
-            ' No transaction is begun here. For each bundle, the event, then its checks, then the
-            ' bundle itself are deleted.
+            ' All deletes run in one transaction, the caller's when one is open (DeleteEventFollowup).
+            ' For each bundle, the event, then its checks, then the bundle itself are deleted.
+            If ownTransaction Then DBHelper.BeginTrans()
             For Each _checkbundle In foodCheckBundles
                 _event = New VendorEvent
                 ' A bundle's id is the id of its vendor event, so the event is found by
@@ -477,7 +479,9 @@ Partial Public Class VendorManager
                 Next
                 DBHelper.Delete(_checkbundle)
             Next
+            If ownTransaction Then DBHelper.CommitTrans()
         Catch ex As Exception
+            If ownTransaction AndAlso DBHelper.inTransaction Then DBHelper.RollbackTrans()
             Throw ex
         Finally
             If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
