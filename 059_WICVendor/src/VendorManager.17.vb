@@ -53,6 +53,7 @@ Partial Public Class VendorManager
     Public Function GetTrainingHistory(ByVal vendorIds() As String, ByVal fromDate As Date, ByVal toDate As Date) As TrainingHistoryReportListItems
         Dim trainingHistoryReportListItems As New TrainingHistoryReportListItems
         Dim filters As New Filters
+        Dim vendorFilters As New Filters
         Try
             For i As Integer = 0 To vendorIds.Length - 1
                 If i = 0 Then
@@ -61,13 +62,16 @@ Partial Public Class VendorManager
                     If vendorIds(i).ToString() = String.Empty Then
                         Exit For
                     Else
-                        filters.Add(New Filter("VendorId", OperatorType.Equal, CType(vendorIds(i).ToString, Object)), ComparerType.And)
+                        vendorFilters.Add(New Filter("VendorId", OperatorType.Equal, CType(vendorIds(i).ToString, Object)), ComparerType.And)
                     End If
 
                 Else
-                    filters.Add(New Filter("VendorId", OperatorType.Equal, CType(vendorIds(i).ToString, Object)), ComparerType.Or)
+                    vendorFilters.Add(New Filter("VendorId", OperatorType.Equal, CType(vendorIds(i).ToString, Object)), ComparerType.Or)
                 End If
             Next
+            If (vendorFilters.ToString().Trim <> "") Then
+                filters.Add(vendorFilters, ComparerType.And)
+            End If
             ' Both ends of the date range are inclusive.
             filters.Add(New Filter("DateAttended", OperatorType.GreaterThanOrEqual, CType(fromDate, Object)), ComparerType.And)
             filters.Add(New Filter("DateAttended", OperatorType.LessThanOrEqual, CType(toDate, Object)), ComparerType.And)
@@ -478,7 +482,6 @@ Partial Public Class VendorManager
             End If
             Return Nothing
         Catch ex As Exception
-            DBHelper.RollbackTrans()
             Throw ex
         Finally
             If Not DBHelper.inTransaction Then
@@ -504,7 +507,6 @@ Partial Public Class VendorManager
             End If
             Return Nothing
         Catch ex As Exception
-            DBHelper.RollbackTrans()
             Throw ex
         Finally
             If Not DBHelper.inTransaction Then
@@ -530,7 +532,6 @@ Partial Public Class VendorManager
             End If
             Return Nothing
         Catch ex As Exception
-            DBHelper.RollbackTrans()
             Throw ex
         Finally
             If Not DBHelper.inTransaction Then
