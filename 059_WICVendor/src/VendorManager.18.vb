@@ -283,7 +283,7 @@ Partial Public Class VendorManager
             ' When no redemptions exist for the month, both totals keep their default values.
             If dsData.Tables(0).Rows.Count > 0 Then
                 vendorInfo.RedeemedChecksTotal = Val(dsData.Tables(0).Rows(0).Item(1))
-                vendorInfo.RedeemedAmountTotal = CInt(dsData.Tables(0).Rows(0).Item(2))
+                vendorInfo.RedeemedAmountTotal = CDec(dsData.Tables(0).Rows(0).Item(2))
             End If
 
             If peerGroupId > 0 Then
