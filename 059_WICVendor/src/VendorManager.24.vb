@@ -67,7 +67,8 @@ Partial Public Class VendorManager
                 ' Added rows go through the same save path as modified rows. SaveContact
                 ' returns the ContactID, which must come first because the cross-reference
                 ' below links to it.
-                For Each vendorContactRow As dsAddressesAndContacts.ContactsRow In VendorContact.Rows
+                For Each vendorContactRow As dsAddressesAndContacts.ContactsRow In vendor.AddressesAndContacts.Contacts.Rows
+                    If vendorContactRow.RowState <> DataRowState.Added Then Continue For
                     With vendorContactRow
                         ' A code is derived from the free-text title only when a title is
                         ' present and no code is set yet. An existing TitleCd is kept as is.
@@ -96,7 +97,8 @@ Partial Public Class VendorManager
             'Save Addresses
             VendorAddress = vendor.AddressesAndContacts.Addresses.GetChanges(DataRowState.Added)
             If Not (VendorAddress Is Nothing) Then
-                For Each vendorAddressRow As dsAddressesAndContacts.AddressesRow In VendorAddress.Rows
+                For Each vendorAddressRow As dsAddressesAndContacts.AddressesRow In vendor.AddressesAndContacts.Addresses.Rows
+                    If vendorAddressRow.RowState <> DataRowState.Added Then Continue For
                     With vendorAddressRow
                         ' The address is saved before its cross-reference, because
                         ' SaveAddressCrossRef needs the AddressID returned here.
@@ -120,12 +122,14 @@ Partial Public Class VendorManager
             ' For deleted rows only the link to the vendor is removed. The address or contact
             ' record itself is left in place by this method.
             If Not (VendorAddress Is Nothing) Then
+                VendorAddress.RejectChanges()
                 For Each AddressRow As dsAddressesAndContacts.AddressesRow In VendorAddress.Rows
                     oSystemMgr.DeleteAddressCrossRef(AddressRow.AddressCrossRefID)
                 Next
             End If
             VendorContact = vendor.AddressesAndContacts.Contacts.GetChanges(DataRowState.Deleted)
             If Not (VendorContact Is Nothing) Then
+                VendorContact.RejectChanges()
                 For Each ContactsRow As dsAddressesAndContacts.ContactsRow In VendorContact.Rows
                     oSystemMgr.DeleteContactCrossRef(ContactsRow.ContactCrossRefID)
                 Next
