@@ -159,9 +159,9 @@ Partial Public Class VendorManager
                         Case table.AutoAssignColumn.ColumnName, table.IncludeColumn.ColumnName
                             strInsert.Append(column.ColumnName + ",")
                             If CBool(vendorColumnValue) Then
-                                strValues.Append(AddValueParameter(command, "N") + ",")
-                            Else
                                 strValues.Append(AddValueParameter(command, "Y") + ",")
+                            Else
+                                strValues.Append(AddValueParameter(command, "N") + ",")
                             End If
                         ' Key and numeric columns pass their typed value so AddWithValue
                         ' infers the SQL type from it. Every other column is sent as its
