@@ -59,9 +59,14 @@ Partial Public Class VendorManager
                     End If
                 Else
                     'Use the adjusted weight value, based on the priority number
-                    MinPercentage = 100 / NoOfRowsForAGroup - 5
-                    MaxPercentage = 100 / NoOfRowsForAGroup + 5
-                    PercentageDeduction = (MaxPercentage - MinPercentage) / (NoOfRowsForAGroup - 1)
+                    If NoOfRowsForAGroup > 1 Then
+                        MinPercentage = 100 / NoOfRowsForAGroup - 5
+                        MaxPercentage = 100 / NoOfRowsForAGroup + 5
+                        PercentageDeduction = (MaxPercentage - MinPercentage) / (NoOfRowsForAGroup - 1)
+                    Else
+                        MaxPercentage = 100
+                        PercentageDeduction = 0
+                    End If
                     For j = 0 To dawView.Count - 1
                         If dawView.Item(j).Item(2) > 0 Then
                             PeerGroupMatchList.Add(New MatchItem(dawView.Item(j).Item(2), MaxPercentage - (dawView.Item(j).Item(2) - 1) * PercentageDeduction))
