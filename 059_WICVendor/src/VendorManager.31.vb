@@ -178,6 +178,7 @@ Partial Public Class VendorManager
             DBHelper.CommitTrans()
         Catch ex As Exception
             DBHelper.RollbackTrans()
+            Throw ex
         Finally
             If (Not DBHelper.inTransaction) AndAlso (DBHelper.DatabaseConnection.State = ConnectionState.Open) Then DBHelper.DatabaseConnection.Close()
         End Try
@@ -481,7 +482,7 @@ Partial Public Class VendorManager
             ' ActivitiesIDs is appended after IN exactly as given, so it must carry its own
             ' parentheses. For example, "(12,65)" gives the filter "TYPE IN (12,65)" and keeps
             ' only activities of those types.
-            dv.RowFilter = expresion & " IN " & ActivitiesIDs & ""
+            If Not String.IsNullOrEmpty(ActivitiesIDs) Then dv.RowFilter = expresion & " IN " & ActivitiesIDs & ""
 
             Using pds As New DataSet
 
@@ -501,7 +502,7 @@ Partial Public Class VendorManager
         Finally
             If (Not DBHelper.inTransaction) AndAlso (DBHelper.DatabaseConnection.State = ConnectionState.Open) Then DBHelper.DatabaseConnection.Close()
             xlat = Nothing
-            dv.Dispose()
+            If dv IsNot Nothing Then dv.Dispose()
             dv = Nothing
             If cmd IsNot Nothing Then cmd.Dispose()
         End Try
