@@ -302,9 +302,9 @@ Partial Public Class VendorManager
                 End With
 
                 ' Replaces the quoted placeholder, quotes and all, with the id from the first row
-                ' of ds1. That row is the earliest visit, because of ORDER BY 2, 3 on the events
-                ' query.
-                sqlstr = sbsql.ToString().Replace("'@@VISITID@@'", visitid)
+                ' of ds1, or with NULL when ds1 has no rows. That row is the earliest visit,
+                ' because of ORDER BY 2, 3 on the events query.
+                sqlstr = sbsql.ToString().Replace("'@@VISITID@@'", If(visitid = String.Empty, "NULL", visitid))
 
                 ds2 = DBHelper.ExecuteDataSet(sqlstr)
 
