@@ -123,7 +123,7 @@ Partial Public Class VendorManager
                     ' the cutoff falls back to 1900, so there is no lower limit.
                     .Append("	                                    AND VI.OCCURREDDATE 	        >=	   (SELECT ISNULL(DATEADD(Month, -1 * MAX(ISNULL(VC1.SubsequentPeriod, 0)), MAX(V1.OccurredDate)), '01/01/1900')" & vbCrLf)
                     .Append("																	    	  FROM VIOLATION                V1" & vbCrLf)
-                    .Append("																	    	  JOIN VIOLATIONTYPE            VT1 ON V1.VIOLATIONTYPEID = VT1.VIOLATIONTYPEID" & vbCrLf)
+                    .Append("																	    	  JOIN VIOLATIONTYPE            VT1 ON V1.VIOLATIONTYPEID = VT1.VIOLATIONTYPEID AND V1.CATEGORY = VT1.CATEGORY" & vbCrLf)
                     .Append("																	     LEFT JOIN VIOLATIONCLASSIFICATION  VC1 ON VT1.CLASSIFICATION = VC1.VIOLATIONCLASSIFICATION" & vbCrLf)
                     .Append("																	    	 WHERE V1.VENDORID = '" & safeVendorID & "'" & vbCrLf)
                     .Append("													                           )" & vbCrLf)
