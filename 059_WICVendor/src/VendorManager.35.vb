@@ -13,12 +13,12 @@ Partial Public Class VendorManager
         ' checks. The rows it returns belong to a copy of the table, not to ds.
         Dim dtAdded As dsVendorInvestigationRecords.VendorInvestigationDetailsDataTable = ds.VendorInvestigationDetails.GetChanges(DataRowState.Added)
         If Not IsNothing(dtAdded) Then
-            For Each drAdded As dsVendorInvestigationRecords.VendorInvestigationDetailsRow In dtAdded
+            For Each drAdded As dsVendorInvestigationRecords.VendorInvestigationDetailsRow In ds.VendorInvestigationDetails.Select("", "", DataViewRowState.Added)
                 SQLBase.Length = 0
                 SQLValues.Length = 0
                 SQLBase.Append("INSERT INTO VendorInvestigationDetails (")
                 SQLValues.Append("VALUES (")
-                For Each col As DataColumn In dtAdded.Columns
+                For Each col As DataColumn In ds.VendorInvestigationDetails.Columns
                     ' The identity column is never written, since the database assigns it.
                     If col.ColumnName <> dtAdded.VendorInvestigationDetailsIDColumn.ColumnName Then
                         ' DBNull and an empty string both become NULL, so an empty string is never
@@ -108,12 +108,12 @@ Partial Public Class VendorManager
         Dim value As String = ""
         Dim dtAdded As dsVendorInvestigationRecords.VendorInvestigationReferralsDataTable = ds.VendorInvestigationReferrals.GetChanges(DataRowState.Added)
         If Not IsNothing(dtAdded) Then
-            For Each drAdded As dsVendorInvestigationRecords.VendorInvestigationReferralsRow In dtAdded
+            For Each drAdded As dsVendorInvestigationRecords.VendorInvestigationReferralsRow In ds.VendorInvestigationReferrals.Select("", "", DataViewRowState.Added)
                 SQLBase.Length = 0
                 SQLValues.Length = 0
                 SQLBase.Append("INSERT INTO VendorInvestigationReferrals (")
                 SQLValues.Append("VALUES (")
-                For Each col As DataColumn In dtAdded.Columns
+                For Each col As DataColumn In ds.VendorInvestigationReferrals.Columns
                     If col.ColumnName <> dtAdded.VendorInvestigationReferralIDColumn.ColumnName Then
                         If IsDBNull(drAdded.Item(col)) OrElse String.IsNullOrEmpty(drAdded.Item(col)) Then
                             SQLBase.Append(col.ColumnName & ",")
