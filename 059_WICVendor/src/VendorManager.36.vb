@@ -160,7 +160,7 @@ Partial Public Class VendorManager
         Try
 
             Dim result As New DataSet
-            result = DBHelper.ExecuteDataSet("exec GetFITypesByPeerGroup " & ReportTypeID & ", '" & FromDate.ToShortDateString & "', '" & ToDate.ToShortDateString & "';")
+            result = DBHelper.ExecuteDataSet("exec GetFITypesByPeerGroup " & ReportTypeID & ", '" & FromDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "', '" & ToDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "';")
 
             ' Result sets are matched to the typed tables by position only and renamed to
             ' their names, so Merge lands them in the typed tables. If the procedure returns
@@ -272,6 +272,7 @@ Partial Public Class VendorManager
                 oCmd.Parameters.Add("@pTableNames", SqlDbType.VarChar).Value = table_names
             End If
 
+            If DBHelper.inTransaction Then oCmd.Transaction = DBHelper.Transaction
             results = DBUtil.TransformDataSet(DBUtil.ExecuteDataSet(oCmd, DBHelper.DatabaseConnection), 0, True)
 
             Return results
