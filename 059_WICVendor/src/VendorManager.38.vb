@@ -653,6 +653,10 @@ Partial Public Class VendorManager
             Return False
         Catch ex As Exception
             Throw ex
+        Finally
+            If Not DBHelper.inTransaction AndAlso DBHelper.DatabaseConnection.State = ConnectionState.Open Then
+                DBHelper.DatabaseConnection.Close()
+            End If
         End Try
     End Function
 
