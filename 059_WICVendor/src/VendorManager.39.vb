@@ -112,12 +112,13 @@ Partial Public Class VendorManager
                 Dim row As dsOnlineProfile.OnlineProfileRow
                 If ds.OnlineProfile.Rows.Count > 0 Then
                     For Each row In ds.OnlineProfile.Rows
+                        If row.RowState = DataRowState.Unchanged Then Continue For
                         insertSql.Length = 0
                         updateSql.Length = 0
                         Select Case row.OnlineProfileID
                             Case 0
                                 'Insert
-                                insertSql.AppendLine("declare @id int set @id = (select coalesce(max(OnlineProfileID), 0) + 1 From OnlineProfile) ")
+                                insertSql.AppendLine("declare @id int begin tran set @id = (select coalesce(max(OnlineProfileID), 0) + 1 From OnlineProfile with (updlock, holdlock)) ")
                                 insertSql.AppendLine("INSERT INTO OnlineProfile (OnlineProfileID,")
                                 updateSql.AppendLine("VALUES (@id,")
 
@@ -172,7 +173,8 @@ Partial Public Class VendorManager
                                 Next
                                 insertSql.Append("CreateUserID, CreateDtTm, ModifyUserID, ModifyDtTm) ")
                                 updateSql.Append("'" + DBHelper.User + "',GETDATE(),'" + DBHelper.User + "',GETDATE())")
-                                DBHelper.ExecuteNonQuery(insertSql.ToString() + updateSql.ToString())
+                                updateSql.AppendLine(" commit tran select @id")
+                                row.OnlineProfileID = CInt(DBHelper.ExecuteScalar(insertSql.ToString() + updateSql.ToString()))
                             Case Is > 0
                                 'Update
                                 updateSql.AppendLine("UPDATE OnlineProfile SET ")
@@ -229,6 +231,7 @@ Partial Public Class VendorManager
                                 'Delete not supported
                         End Select
                     Next
+                    ds.OnlineProfile.AcceptChanges()
                 End If
 
             Catch ex As Exception
@@ -339,6 +342,7 @@ Partial Public Class VendorManager
             Me.SaveRelationship(parentId, activity.FollowUpActivityId, isEvent)
             abuse.AbuseId = activity.FollowUpActivityId
             DBHelper.Save(abuse)
+            fullList = activity
         Catch ex As Exception
             DBHelper.RollbackTrans()
             Throw ex
@@ -451,7 +455,7 @@ Partial Public Class VendorManager
 
                 Using reader As SqlClient.SqlDataReader = cmd.ExecuteReader()
 
-                    If reader.Read() Then
+                    If reader.Read() AndAlso Not reader.IsDBNull(0) Then
                         maxAreaId = reader(0)
                     End If
 
