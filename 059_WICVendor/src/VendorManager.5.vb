@@ -208,7 +208,7 @@ Partial Public Class VendorManager
 
                         ' The join compares codes as bigint so that codes differing only in
                         ' leading zeros match. For example, '000123' and '123' both become 123.
-                        Dim ssqlupc As String = "Select VendorUPCPrice.UpcCd, VendorPrice from VendorUPCPrice " & _
+                        Dim ssqlupc As String = "Select EbtAuthorizedUpc.UpcCd, VendorPrice from VendorUPCPrice " & _
                       " Join EbtAuthorizedUpc on convert(bigint,VendorUpcPrice.UpcCd) = convert(bigint,EbtAuthorizedUpc.UpcCd) " & _
                       " Join FoodDistributionItem on EbtAuthorizedUpc.DistributionItemID = FoodDistributionItem.DistributionItemID" & _
                       " Where Allowable = 'Y' and getdate() between EbtAuthorizedUpc.StartDate" & _
@@ -359,6 +359,7 @@ Partial Public Class VendorManager
 
             reader = File.OpenText(Path.Combine(settings.LocalDataPath, "vendorappbase.xml"))
             xmltext = reader.ReadToEnd
+            reader.Close()
             endtag = "</Section>"
             ' The template must contain "</Section>". Without it, LastIndexOf returns -1 and ix
             ' becomes -1 + 10 = 9, so the extra questions are spliced in at character 9.
