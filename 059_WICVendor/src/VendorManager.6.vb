@@ -423,8 +423,9 @@ Partial Public Class VendorManager
             ' Get the answers for the VQS questions
             '
             Dim maps As New VQSMaps
+            searchFilters = New Filters
             searchFilters.Add(New Filter("SurveyId", OperatorType.Equal, externalId), ComparerType.And)
-            DBHelper.Search(VQSMapMapping.GetMappings, maps)
+            DBHelper.Search(VQSMapMapping.GetMappings, maps, searchFilters)
             ' Sorting by DisplaySequence makes the answers save in the order the questions are
             ' shown.
             maps.Sort("DisplaySequence", SortDirection.Ascending)
@@ -474,15 +475,17 @@ Partial Public Class VendorManager
             DBHelper.Search(EmailRecipientMapping.GetMappings, recipients, searchFilters)
             Dim sb As New StringBuilder
             For Each recipient As EmailRecipient In recipients
+                If sb.Length > 0 Then
+                    sb.Append(",")
+                End If
                 sb.Append(recipient.EmailAddress)
-                sb.Append(";")
             Next
 
             ' The sender address and, below, the SMTP host are decrypted from session settings
             ' using the u and p values that GetParts fills in. When no recipients are configured
             ' the "to" string is empty and MailMessage throws, after all of the data above has
             ' already been saved.
-            Dim msg As New MailMessage(g.Decrypt(settings.S2, u, p), sb.ToString)
+            Using msg As New MailMessage(g.Decrypt(settings.S2, u, p), sb.ToString)
             With msg
                 sb = New StringBuilder
                 .Subject = "Online Vendor Application Processed"
@@ -499,8 +502,10 @@ Partial Public Class VendorManager
                 sb.Append("This message was sent by an automated process. Do not reply to this message.")
                 .Body = sb.ToString
             End With
-            Dim client As New SmtpClient(g.Decrypt(settings.S1, u, p))
-            client.Send(msg)
+            Using client As New SmtpClient(g.Decrypt(settings.S1, u, p))
+                client.Send(msg)
+            End Using
+            End Using
 
         Catch ex As Exception
             ' This method never begins a transaction itself, so any open transaction belongs to
