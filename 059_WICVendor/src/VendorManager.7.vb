@@ -360,7 +360,7 @@ Partial Public Class VendorManager
                                         "[CREATEUSERID],[CREATEDTTM],[MODIFYUSERID],[MODIFYDTTM]) " & _
                                         "VALUES(" & _
                                                 rtn.FollowUpActivityId & ",'" & Replace(vendorID, "'", "''") & "','" & _
-                                                startDate & "','" & Replace(currentStatus, "'", "''") & "','" & Replace(DBHelper.User, "'", "''") & "', getdate(), NULL, NULL" & _
+                                                startDate.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(currentStatus, "'", "''") & "','" & Replace(DBHelper.User, "'", "''") & "', getdate(), NULL, NULL" & _
                                                 ")"
 
             DBHelper.ExecuteNonQuery(strInsert)
@@ -576,7 +576,6 @@ Partial Public Class VendorManager
             End If
 
             Me.SaveVendor_App(vendor)
-            DBHelper.CommitTrans()
 
             'VD stamp recorded in stamp history file
             With vendorHistory
@@ -597,6 +596,7 @@ Partial Public Class VendorManager
             followupActivityTemp.OccurenceID = rtnFollowupActivity.FollowUpActivityId
             DBHelper.Load(followupActivityTemp)
 
+            DBHelper.CommitTrans()
             Return followupActivityTemp
 
         Catch ex As Exception
