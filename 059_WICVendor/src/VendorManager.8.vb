@@ -178,6 +178,7 @@ Partial Public Class VendorManager
             DBHelper.CommitTrans()
         Catch ex As Exception
             DBHelper.RollbackTrans()
+            Throw ex
         Finally
             If Not DBHelper.inTransaction Then
                 If DBHelper.DatabaseConnection.State = ConnectionState.Open Then
@@ -623,7 +624,7 @@ Partial Public Class VendorManager
             DBHelper.CommitTrans()
         Catch ex As Exception
             DBHelper.RollbackTrans()
-
+            Throw ex
         Finally
             If Not DBHelper.inTransaction Then
                 If DBHelper.DatabaseConnection.State = ConnectionState.Open Then
@@ -702,7 +703,7 @@ Partial Public Class VendorManager
             DBHelper.CommitTrans()
         Catch ex As Exception
             DBHelper.RollbackTrans()
-
+            Throw ex
         Finally
             If Not DBHelper.inTransaction Then
                 If DBHelper.DatabaseConnection.State = ConnectionState.Open Then
@@ -765,10 +766,9 @@ Partial Public Class VendorManager
         Try
             DBHelper.BeginTrans()
             Try
-                ' MIN on the IDs compares them as stored, and LEN measures that lowest value. For
-                ' text IDs "10000" and "9", MIN is "10000", so the result is 5, not 1. An empty
-                ' table gives NULL, which CInt cannot convert.
-                Dim sql As String = "Select LEN(min(vendorid)) from vendor"
+                ' LEN measures each ID and MIN takes the shortest. For text IDs "10000" and "9",
+                ' the result is 1. An empty table gives NULL, which CInt cannot convert.
+                Dim sql As String = "Select min(LEN(vendorid)) from vendor"
                 vendorIDLen = CInt(DBHelper.ExecuteScalar(sql))
 
                 DBHelper.CommitTrans()
