@@ -200,9 +200,9 @@ Partial Public Class VendorManager
 
             followupActivity = SaveFollowupActivity(followupActivity)
 
-            ' The checks are saved with whatever ComplianceBuyListId they already carry. This
-            ' method does not assign it.
+            ' The checks are saved under the follow-up activity's id, which is also the list's id.
             For Each complianceBuyListCheck In complianceBuyList.Checks
+                complianceBuyListCheck.ComplianceBuyListId = followupActivity.FollowUpActivityId
                 DBHelper.Save(complianceBuyListCheck)
             Next
 
@@ -456,7 +456,7 @@ Partial Public Class VendorManager
                         For Each vReturnedCompCheckViolation As ReturnedCompCheckViolation In returnedComplianceBuyCheck.ReturnedCompCheckViolations
                             vReturnedCompCheckViolation.ReturnedId = returnedComplianceBuyCheck.ReturnedId
 
-                            vLinkedFollowupActivity = New FollowupActivity
+                            vLinkedFollowupActivity = Nothing
                             For Each violation As Violation In returnedComplianceBuy.Violations
                                 ' Only the first violation matching both this check's serial and
                                 ' the detail's type code is saved, because of the Exit For below.
@@ -533,6 +533,7 @@ Partial Public Class VendorManager
                                 Dim vDeleteReturnedCompCheckViolation As ReturnedCompCheckViolation = New ReturnedCompCheckViolation
                                 vDeleteReturnedCompCheckViolation.ViolationId = viccs
                                 vDeleteReturnedCompCheckViolation.ReturnedId = returnedComplianceBuyCheck.ReturnedId
+                                vDeleteReturnedCompCheckViolation.ViolationTypeCode = vListOfViolationTypeCodesInFollowUpActivity(vI)
                                 DBHelper.Load(vDeleteReturnedCompCheckViolation)
                                 DBHelper.Delete(vDeleteReturnedCompCheckViolation)
 
