@@ -36,7 +36,7 @@ Public Class ViolationAlert
     ''' </summary>
     Public Sub UpdateViolationAlertFlag(ByVal VvendorId As String, ByVal vViolationIds As String, ByVal vFlag As String)
         Dim query As New System.Text.StringBuilder
-        ' Any exception is caught and dropped, so the caller gets no sign of failure.
+        ' Any exception is rethrown to the caller.
         Try
             ' IDs go into the SQL unquoted, so only digits, commas and whitespace are accepted,
             ' and Nothing is checked as empty. Example: "12, 15" passes, while "12;15" returns
@@ -52,6 +52,7 @@ Public Class ViolationAlert
             DBHelper.ExecuteNonQuery(query.ToString())
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
