@@ -298,15 +298,15 @@ Public Class ViolationTypeManagement
 
     ''' <summary>
     ''' Returns one more than the largest ID that SQL Server's IsNumeric accepts. For example,
-    ''' IDs "3", "12" and "X" give 13. If no ID is numeric, MAX returns NULL, and CInt of the
-    ''' DBNull scalar throws InvalidCastException.
+    ''' IDs "3", "12" and "X" give 13. If no ID is numeric, MAX returns NULL, which is taken
+    ''' as 0, so the result is 1.
     ''' </summary>
     Public Function GetMaxViolationType() As Integer
         Try
             Dim Query As String
             Dim MaxViolationType As Integer
 
-            Query = "SELECT MAX(CAST(ViolationTypeID AS INT)) + 1 AS NextViolationType" & vbCrLf & _
+            Query = "SELECT ISNULL(MAX(CAST(ViolationTypeID AS INT)), 0) + 1 AS NextViolationType" & vbCrLf & _
                     "FROM   ViolationType" & vbCrLf & _
                     "WHERE  IsNumeric(ViolationTypeID) = 1"
 
