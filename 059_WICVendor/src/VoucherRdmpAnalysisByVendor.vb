@@ -60,6 +60,7 @@ Public Class VoucherRdmpAnalysisByVendor
                 .SelectCommand = cmd
                 ' Fill adds rows to the existing table in mDs. Repeated calls accumulate rows
                 ' unless the table has a primary key to merge on, or is cleared first.
+                mDs.VoucherRdmpAnalysisByVendor.Clear()
                 .Fill(mDs.VoucherRdmpAnalysisByVendor)
             End With
             Return mDs
