@@ -556,7 +556,7 @@ Public Class dsMonitorArea
         
         Public Function FindByMonitorAreaID(ByVal ID As String) As MonitorAreaRow
             For Each r As MonitorAreaRow In Rows
-                If r.MonitorAreaID = ID Then Return r
+                If r.RowState <> Global.System.Data.DataRowState.Deleted AndAlso r.MonitorAreaID = ID Then Return r
             Next
             Return Nothing
         End Function
@@ -779,7 +779,7 @@ Public Class dsMonitorArea
                 Return SortValue.ToString
             End Get
             Set(ByVal Value As String)
-                Dim val As String = Value, p As Integer = SortValue
+                Dim val As String = Value, p As Integer = 0
                 Dim parsed As Boolean = Integer.TryParse(val, p)
                 SortValue = p
                 If Not parsed Then
