@@ -1010,7 +1010,7 @@ Partial Public Class dsViolationTypes
         Dim dicViolationTypes As New Dictionary(Of String, String)
         dicViolationTypes.Add("", "")
         For Each vt As dsViolationTypes.dtViolationTypesRow In dtViolationTypes
-            If vt.Active = "Y" Then
+            If vt.Active = "Y" AndAlso Not dicViolationTypes.ContainsKey(vt.ViolationTypeID) Then
                 dicViolationTypes.Add(vt.ViolationTypeID, vt.Description)
             End If
         Next
