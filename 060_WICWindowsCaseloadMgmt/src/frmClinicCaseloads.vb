@@ -641,6 +641,7 @@ Partial Public Class frmClinicCaseloads
             textBoxCol1.TextBox.MaxLength = TextBoxMaxLength
 
             If textBoxCol1 IsNot Nothing Then
+                RemoveHandler textBoxCol1.TextBox.KeyPress, AddressOf GridColumns_KeyPress
                 AddHandler textBoxCol1.TextBox.KeyPress, AddressOf GridColumns_KeyPress
 
             End If
@@ -648,6 +649,7 @@ Partial Public Class frmClinicCaseloads
             textBoxCol2.TextBox.MaxLength = TextBoxMaxLength
 
             If textBoxCol2 IsNot Nothing Then
+                RemoveHandler textBoxCol2.TextBox.KeyPress, AddressOf GridColumns_KeyPress
                 AddHandler textBoxCol2.TextBox.KeyPress, AddressOf GridColumns_KeyPress
 
             End If
@@ -655,6 +657,7 @@ Partial Public Class frmClinicCaseloads
             textBoxCol3.TextBox.MaxLength = TextBoxMaxLength
 
             If textBoxCol3 IsNot Nothing Then
+                RemoveHandler textBoxCol3.TextBox.KeyPress, AddressOf GridColumns_KeyPress
                 AddHandler textBoxCol3.TextBox.KeyPress, AddressOf GridColumns_KeyPress
 
             End If
@@ -662,6 +665,7 @@ Partial Public Class frmClinicCaseloads
             textBoxCol4.TextBox.MaxLength = TextBoxMaxLength
 
             If textBoxCol4 IsNot Nothing Then
+                RemoveHandler textBoxCol4.TextBox.KeyPress, AddressOf GridColumns_KeyPress
                 AddHandler textBoxCol4.TextBox.KeyPress, AddressOf GridColumns_KeyPress
             End If
 
@@ -676,6 +680,7 @@ Partial Public Class frmClinicCaseloads
             textBoxCol5.TextBox.MaxLength = TextBoxMaxLength
 
             If textBoxCol5 IsNot Nothing Then
+                RemoveHandler textBoxCol5.TextBox.KeyPress, AddressOf GridColumns_KeyPress
                 AddHandler textBoxCol5.TextBox.KeyPress, AddressOf GridColumns_KeyPress
 
             End If
@@ -684,6 +689,7 @@ Partial Public Class frmClinicCaseloads
             textBoxCol6.TextBox.MaxLength = TextBoxMaxLength
 
             If textBoxCol6 IsNot Nothing Then
+                RemoveHandler textBoxCol6.TextBox.KeyPress, AddressOf GridColumns_KeyPress
                 AddHandler textBoxCol6.TextBox.KeyPress, AddressOf GridColumns_KeyPress
 
             End If
@@ -692,6 +698,7 @@ Partial Public Class frmClinicCaseloads
             textBoxCol7.TextBox.MaxLength = TextBoxMaxLength
 
             If textBoxCol7 IsNot Nothing Then
+                RemoveHandler textBoxCol7.TextBox.KeyPress, AddressOf GridColumns_KeyPress
                 AddHandler textBoxCol7.TextBox.KeyPress, AddressOf GridColumns_KeyPress
             End If
 
@@ -855,6 +862,11 @@ Partial Public Class frmClinicCaseloads
         Try
             'Load the selected year generated data into the tabs and grid cells
             LoadDataToGrids()
+
+            If Not ApplicationManager.CurrentStaffMember.HasPermission(Security.AccessLevelTypeEnum.WRITE, Security.FeatureTypeEnum.STATE_OVERHEAD) Then
+                dgEstimatedEligibles.ReadOnly = True
+                dgHighRiskGoals.ReadOnly = True
+            End If
 
             ' A new year is allowed only while the newest year is selected, because the new ID
             ' is built from that year.
