@@ -643,6 +643,7 @@ Public Class frmEstimatedEligibleCaseload
                         cboMonths.Items.IndexOf( _
                         .EligibleEstimates(0).EstimateDate.Substring(4, 2) & "/" & _
                             .EligibleEstimates(0).EstimateDate.Substring(0, 4))
+                    cboMonths_SelectionChangeCommitted(cboMonths, EventArgs.Empty)
                 End If
             End With
         Catch ex As Exception
@@ -690,8 +691,8 @@ Public Class frmEstimatedEligibleCaseload
                         If ugCaseloads.ActiveRow.Selected OrElse ugCaseloads.ActiveCell Is ugCaseloads.ActiveRow.Cells(1) Then
                             ugCaseloads.ActiveRow.Selected = False
 
-                            ugCaseloads.ActiveCell = ugCaseloads.ActiveRow.Cells(4)
                             ugCaseloads.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.FirstCellInRow)
+                            ugCaseloads.ActiveCell = ugCaseloads.ActiveRow.Cells(4)
                         Else
                             ugCaseloads.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.PrevCellByTab)
                         End If
