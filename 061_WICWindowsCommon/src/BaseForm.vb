@@ -378,12 +378,26 @@ Public Class BaseForm
             ' inside the message sentence.
             WIC.Common.ResourceManager.ThrowStandardMessage( _
                 5109D, _
-                SecurityUtilities.GetAccessVerbString(RequestedAccess).ToLower, _
+                SecurityUtilities.GetAccessVerbString(ModeAccessVerb()).ToLower, _
                 SecurityItemName)
 
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Returns the requested verb; when none was requested, the verb of the Mode being checked.
+    ''' </summary>
+    Private Function ModeAccessVerb() As AccessVerb
+        If RequestedAccess <> AccessVerb.None Then Return RequestedAccess
+        Select Case Mode
+            Case FormModeTypeEnum.fmtAdd
+                Return AccessVerb.Add
+            Case FormModeTypeEnum.fmtEdit
+                Return AccessVerb.Change
+        End Select
+        Return AccessVerb.View
+    End Function
 
     ''' <summary>
     '''  Returns false if the current user will never be in the mode to 
