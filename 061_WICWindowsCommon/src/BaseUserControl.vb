@@ -236,9 +236,18 @@ Public Class BaseUserControl
     '''   </para>
     ''' </remarks>
     Public Overridable Function CheckPreConditionsOK() As Boolean
-        ' CheckAccess runs with AccessVerb.None whatever the Mode. A denial arrives as the
+        ' CheckAccess runs with the verb that matches the current Mode. A denial arrives as the
         ' exception from CheckAccess, so the return value is always True.
-        CheckAccess(AccessVerb.None)
+        Dim modeVerb As AccessVerb = AccessVerb.None
+        Select Case Mode
+            Case FormModeTypeEnum.fmtAdd
+                modeVerb = AccessVerb.Add
+            Case FormModeTypeEnum.fmtEdit
+                modeVerb = AccessVerb.Amend
+            Case FormModeTypeEnum.fmtView
+                modeVerb = AccessVerb.View
+        End Select
+        CheckAccess(modeVerb)
         Return True
 
     End Function
