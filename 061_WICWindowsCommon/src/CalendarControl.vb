@@ -91,7 +91,7 @@ Public Class CalendarControl
             Return MyBase.MonthScrollChange
         End Get
         Set(ByVal Value As Int32)
-            MyBase.MonthScrollChange = 0
+            MyBase.MonthScrollChange = Value
         End Set
     End Property
 
@@ -182,10 +182,10 @@ Public Class CalendarControl
             DatePattern2) OrElse System.Text.RegularExpressions.Regex.IsMatch(Me.Text.ToUpper(), _
             DatePattern4) Then
 
-                ' Matching text is parsed with CDate, which uses the current culture, and
+                ' Matching text is parsed month first with the invariant culture, and
                 ' rewritten in short date format. Text that fits a pattern but is not a real date
                 ' throws here and is blanked by the catch.
-                Me.Text = CDate(Me.Text).ToShortDateString
+                Me.Text = DateTime.Parse(Me.Text, System.Globalization.CultureInfo.InvariantCulture).ToShortDateString
             Else
 
                 'user entered an invalid date so blank it out
