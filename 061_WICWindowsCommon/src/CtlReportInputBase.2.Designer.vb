@@ -791,7 +791,7 @@ Partial Class CtlReportInputBase
         Me.tlpFoodCenterListBox.ColumnCount = 2
         Me.tlpFoodCenterListBox.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 90.0!))
         Me.tlpFoodCenterListBox.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.tlpFoodCenterListBox.Controls.Add(Me.lstFoodCenter, 0, 0)
+        Me.tlpFoodCenterListBox.Controls.Add(Me.lstFoodCenter, 1, 0)
         Me.tlpFoodCenterListBox.Controls.Add(Me.lblFoodCenterListBox, 0, 0)
         Me.tlpFoodCenterListBox.Location = New System.Drawing.Point(0, 537)
         Me.tlpFoodCenterListBox.Margin = New System.Windows.Forms.Padding(0)
