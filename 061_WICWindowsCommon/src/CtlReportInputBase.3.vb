@@ -559,6 +559,7 @@ Partial Public Class CtlReportInputBase
             '-- Set the beginning date to the maximum allowed month
             If MaximumDate > Date.MinValue AndAlso MaximumDate < Date.MaxValue Then
                 startDate = MaximumDate.Date.AddDays(1 - MaximumDate.Day)
+                runningDate = startDate.AddMonths(kMonthsToLoad)
             End If
 
             ' An explicit MinimumDate replaces the 17-month lower bound, whether that makes
@@ -775,7 +776,7 @@ Partial Public Class CtlReportInputBase
                 AgencyID = Me.AgencyIDs
                 OK = True
             End If
-            If Me.ShowClinicListBox AndAlso Not cboClinic.HasNoValue Then
+            If Me.ShowClinicListBox AndAlso Not String.IsNullOrEmpty(Me.ServiceSiteIDs) Then
                 ClinicID = Me.ServiceSiteIDs
                 OK = True
             End If
