@@ -44,7 +44,7 @@ Private mcolumnHeaderHeight As Integer = 13
 Public ReadOnly Property FirstVisibleRow() As Integer
     Get
         'Take the base type
-        Dim t As Type = Me.GetType()
+        Dim t As Type = GetType(System.Windows.Forms.DataGrid)
         'Load the private field
         Dim prop As FieldInfo = t.GetField("firstVisibleRow", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase Or BindingFlags.GetField Or BindingFlags.GetProperty)
         'Return the value of the field for the current instance
@@ -493,9 +493,9 @@ Public ReadOnly Property RowCount() As Integer
     Get
         Dim i As Integer
         Try
-            ' Binds on DataSource alone, without DataMember; any exception, including no data
+            ' Binds on DataSource and DataMember; any exception, including no data
             ' source, yields 0.
-            i = Me.BindingContext(Me.DataSource).Count
+            i = Me.BindingContext(Me.DataSource, Me.DataMember).Count
         Catch ex As Exception
             i = 0
         End Try
