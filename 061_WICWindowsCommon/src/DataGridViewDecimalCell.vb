@@ -65,7 +65,7 @@ Public Class DataGridViewDecimalCell
         ctl.FormatString = mFormatString
 
         ' An empty cell opens its editor as "0". Any other value must convert with CDec.
-        If Me.Value Is Nothing Then
+        If Me.Value Is Nothing OrElse IsDBNull(Me.Value) Then
             ctl.Text = "0"
         Else
             ctl.Text = Format(CDec(Me.Value), mFormatString)
