@@ -53,8 +53,8 @@ Public Class DataGridViewDecimalColumn : Inherits DataGridViewColumn
         Set(ByVal value As DataGridViewCell)
 
             ' Ensure that the cell used for the template is a DataGridViewDecimalCell.
-            If value IsNot Nothing AndAlso Not value.GetType() _
-                   .IsAssignableFrom(GetType(DataGridViewDecimalCell)) Then
+            If value IsNot Nothing AndAlso Not GetType(DataGridViewDecimalCell) _
+                   .IsAssignableFrom(value.GetType()) Then
 
                 Throw New InvalidCastException("Must be a DataGridViewDecimalCell")
             End If
