@@ -63,6 +63,16 @@ Public Class NumericUpDownCell
 
     End Sub
 
+    Public Overrides Function Clone() As Object
+        Dim cell As NumericUpDownCell = CType(MyBase.Clone(), NumericUpDownCell)
+        cell.mFormatString = mFormatString
+        cell.mDecimalPlaces = mDecimalPlaces
+        cell.mIncrement = mIncrement
+        cell.mMaxvalue = mMaxvalue
+        cell.mMinvalue = mMinvalue
+        Return cell
+    End Function
+
 #End Region
 
 #Region "   EditingControlValueChanged readonly override function imp "
@@ -183,6 +193,10 @@ Public Class NumericUpDownCell
         ctl.FormatString = mFormatString
         ' The stored cell value is clamped, and the clamped value is written back to the cell.
         ' For example, with Maxvalue 10 a value of 12 becomes 10.
+        If Value Is Nothing OrElse IsDBNull(Value) Then
+            ctl.Value = Math.Min(Math.Max(0D, ctl.Minimum), ctl.Maximum)
+            Return
+        End If
         If Value > ctl.Maximum Then
             Value = ctl.Maximum
         End If
