@@ -229,13 +229,13 @@ Public Class DatasetExcelConversion
                     For X2 As Integer = 1 To WorkSheet.Columns.Count
                         If mExcel.Cells(1, X2).value = Nothing Then Exit For
                         LastColIndex = X2
-                        Dim DC As New DataColumn(mExcel.Cells(1, X2).value.Replace(" ", "_"))
+                        Dim DC As New DataColumn(CStr(mExcel.Cells(1, X2).value).Replace(" ", "_"))
                         DT.Columns.Add(DC)
 
                     Next
 
                     For X2 As Integer = 2 To mExcel.Rows.Count
-                        If mExcel.Cells(X2, 1).value = Nothing Then Exit For
+                        If mExcel.Cells(X2, 1).value Is Nothing Then Exit For
                         Dim objects() As String = {}
 
                         For X3 As Integer = 1 To LastColIndex
@@ -284,7 +284,7 @@ Public Class DatasetExcelConversion
         Next
 
         For Each DGVR As DataGridViewRow In dgv.Rows
-            If bHideHiddenRows AndAlso Not DGVR.Visible Then
+            If (bHideHiddenRows AndAlso Not DGVR.Visible) OrElse DGVR.IsNewRow Then
                 Continue For
             End If
 
@@ -338,15 +338,20 @@ Public Class DatasetExcelConversion
         mDS = ds
         mColumnsToLock = ColumnsToLock
         mRowNumsToLock = RowNumsToLock
-        LoadDatatable()
-        mFileName = FileName
+        Try
+            LoadDatatable()
+            mFileName = FileName
 
-        ' The old file is removed first so SaveAs does not stop on an overwrite prompt.
-        If System.IO.File.Exists(mFileName) Then
-            System.IO.File.Delete(mFileName)
-        End If
+            ' The old file is removed first so SaveAs does not stop on an overwrite prompt.
+            If System.IO.File.Exists(mFileName) Then
+                System.IO.File.Delete(mFileName)
+            End If
 
-        mWorkBook.SaveAs(Filename:=mFileName, AccessMode:=Excel.XlSaveAsAccessMode.xlNoChange)
+            mWorkBook.SaveAs(Filename:=mFileName, AccessMode:=Excel.XlSaveAsAccessMode.xlNoChange)
+        Catch
+            Close()
+            Throw
+        End Try
 
         ' With bOpen, Excel is left running and visible and Close is not called. The running
         ' instance is then left to the user.
@@ -544,7 +549,7 @@ Public Class DatasetExcelConversion
 
                 If mColumnsToLock.Contains(DC.ColumnName) OrElse mRowNumsToLock.Contains(RowIndex + 1) Then
                     'DO NOT LOCK THE COLUMNS - ALL IS ALLOWED UNDER THIS SECTION
-                    If myRange.Value(Missing.Value).Gettype.Name <> GetType(Double).Name Then
+                    If myRange.Value(Missing.Value) Is Nothing OrElse myRange.Value(Missing.Value).Gettype.Name <> GetType(Double).Name Then
                         myRange.Validation.Add(Excel.XlDVType.xlValidateCustom, Excel.XlDVAlertStyle.xlValidAlertStop, Excel.XlFormatConditionOperator.xlEqual, sValue)
                     Else
                         myRange.Validation.Add(Excel.XlDVType.xlValidateDecimal, Excel.XlDVAlertStyle.xlValidAlertStop, Excel.XlFormatConditionOperator.xlEqual, myRange.Value(Missing.Value))
