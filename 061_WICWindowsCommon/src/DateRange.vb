@@ -53,7 +53,7 @@ Public Class DateRange
             mRequiredStartBeforeEnd = value
         End Set
     End Property
-    <System.ComponentModel.Browsable(True), system.ComponentModel.DefaultValue(GetType(DateValueRequirement), "0")> _
+    <System.ComponentModel.Browsable(True), system.ComponentModel.DefaultValue(GetType(DateValueRequirement), "AfterToday")> _
         Public Property RequiredStartValueIs() As DateValueRequirement
         Get
             Return mRequiredStartValueIs
@@ -165,7 +165,7 @@ Public Class DateRange
         ' Equal dates pass; the rule is broken only when the end is strictly earlier. The error is
         ' tied to the range's own tag, not to either calendar.
         If EndDate < StartDate Then
-            AddRuleForEditing(WIC.Common.ResourceManager.EditErrorMessagesTypeEnum.FirstDateMustBeBeforeSecond, Me.Tag.ToString)
+            AddRuleForEditing(WIC.Common.ResourceManager.EditErrorMessagesTypeEnum.FirstDateMustBeBeforeSecond, If(Me.Tag Is Nothing, Me.Name, Me.Tag.ToString))
         End If
 
     End Sub
@@ -252,13 +252,14 @@ Public Class DateRange
             Return GetStartDate()
         End Get
         Set(ByVal Value As String)
-            ' An empty string clears the date. Text that Date.TryParse rejects under the current
-            ' culture is ignored and leaves the old value in place.
+            ' An empty string clears the date. Text in the getter's month-first form is read as
+            ' such; other text that Date.TryParse rejects under the current culture is ignored and
+            ' leaves the old value in place.
             If Value = "" Then
                 uccBeg.Value = DBNull.Value
             Else
                 Dim d As Date
-                If Date.TryParse(Value, d) Then
+                If Date.TryParseExact(Value, "MM-dd-yyyy", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, d) OrElse Date.TryParse(Value, d) Then
                     uccBeg.Value = d
                 End If
             End If
@@ -273,7 +274,7 @@ Public Class DateRange
                 uccEnd.Value = DBNull.Value
             Else
                 Dim d As Date
-                If Date.TryParse(Value, d) Then
+                If Date.TryParseExact(Value, "MM-dd-yyyy", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, d) OrElse Date.TryParse(Value, d) Then
                     uccEnd.Value = d
                 End If
             End If
