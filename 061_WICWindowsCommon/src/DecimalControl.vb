@@ -72,13 +72,13 @@ Public Class DecimalControl
     Public Overrides Property Text() As String
         Get
             ' convert value to decimal, and return as formatted string.
-            ' Note that the text could contain at % sign on the end, in which
-            ' case it would not convert.  Either way, the format should strip
+            ' Note that the text could contain at % sign on the end, which
+            ' is removed before converting.  Either way, the format should strip
             ' out the percent sign.
             Dim TempDecimal As Decimal
             ' Text that fails to parse, including an empty box, is read back as 0 formatted, which
             ' is "0".
-            Decimal.TryParse(MyBase.Text, TempDecimal)
+            Decimal.TryParse(MyBase.Text.TrimEnd("%"c), TempDecimal)
             Dim strOut As String = TempDecimal.ToString(mFormatString)
             Return strOut
         End Get
@@ -118,6 +118,7 @@ Public Class DecimalControl
             ' change the text.
             If Not IsCharAllowed(e.KeyChar, True) Then
                 e.Handled = True
+                Exit Sub
             End If
             Select Case e.KeyChar
                 Case Chr(1) : Exit Sub      'ctrl-a
