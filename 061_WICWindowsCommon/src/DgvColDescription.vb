@@ -159,13 +159,14 @@ Public Class DgvColDescription
         Return mName
     End Function
     Public Function GetColAlignment() As System.Windows.Forms.DataGridViewContentAlignment
-        ' Checkbox columns are always centered, whatever their value type. Of the integer codes,
-        ' only those listed right-align. Int64, UInt16 and SByte fall to the left.
+        ' Checkbox columns are always centered, whatever their value type. All integer codes
+        ' right-align, as do the floating-point and decimal codes.
         If Me.ColType = dgvColDescription.ColumnType.Checkbox Then Return System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Select Case mValueType
             Case TypeCode.String
                 Return System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
             Case TypeCode.Byte, TypeCode.Int16, TypeCode.Int32, TypeCode.UInt32, TypeCode.UInt64, _
+                 TypeCode.Int64, TypeCode.UInt16, TypeCode.SByte, _
                  TypeCode.Single, TypeCode.Double, TypeCode.Decimal
                 Return System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
             Case Else
@@ -179,6 +180,7 @@ Public Class DgvColDescription
                 Return System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
             ' Numeric headers are centered while their cells are right-aligned.
             Case TypeCode.Byte, TypeCode.Int16, TypeCode.Int32, TypeCode.UInt32, TypeCode.UInt64, _
+                 TypeCode.Int64, TypeCode.UInt16, TypeCode.SByte, _
                  TypeCode.Single, TypeCode.Double, TypeCode.Decimal
                 Return System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
             Case Else
