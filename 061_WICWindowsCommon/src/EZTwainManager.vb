@@ -544,8 +544,6 @@ Public Class EZTwainManager
 
 				newSource.SupportedGroups = tw.SupportedGroups
 
-				Marshal.FreeHGlobal(CType(tw.Id, IntPtr))
-
 				Sources.Add(newSource)
 
 				Return True
@@ -624,11 +622,11 @@ Public Class EZTwainManager
                   ' "scan x 100" gives "^.*(wia|wia-){1}.*scan.*x.*100.*$", which matches
                   ' "wia-scan x 100". A product name containing "wia" before the device words
                   ' counts as a sure match and ends the search for this device.
-                  truer = New Regex("^.*(wia|wia-){1}.*" & (Replace(comparisonName, " ", ".*")) & ".*$", RegexOptions.IgnoreCase)
+                  truer = New Regex("^.*(wia|wia-){1}.*" & (Replace(Regex.Escape(comparisonName), "\ ", ".*")) & ".*$", RegexOptions.IgnoreCase)
                   ' This looser pattern, "^.*scan.*x.*100.*$" for the same name, only collects
                   ' candidates. Several sources can match it, and the version pass below picks
                   ' among them.
-                  trueregex = New Regex("^.*" & (Replace(comparisonName, " ", ".*")) & ".*$", RegexOptions.IgnoreCase)
+                  trueregex = New Regex("^.*" & (Replace(Regex.Escape(comparisonName), "\ ", ".*")) & ".*$", RegexOptions.IgnoreCase)
 
                   If truer.IsMatch(sourceProductName) Then
                      ' Single match
@@ -646,8 +644,8 @@ Public Class EZTwainManager
                ' Look for a match to the WMI Object Description
                If comparisonDescription.Length > 0 Then
                   Dim truer As Regex, trueregex As Regex
-                  truer = New Regex("^.*(wia|wia-){1}.*" & (Replace(comparisonDescription, " ", ".*")) & ".*$", RegexOptions.IgnoreCase)
-                  trueregex = New Regex("^.*" & (Replace(comparisonDescription, " ", ".*")) & ".*$", RegexOptions.IgnoreCase)
+                  truer = New Regex("^.*(wia|wia-){1}.*" & (Replace(Regex.Escape(comparisonDescription), "\ ", ".*")) & ".*$", RegexOptions.IgnoreCase)
+                  trueregex = New Regex("^.*" & (Replace(Regex.Escape(comparisonDescription), "\ ", ".*")) & ".*$", RegexOptions.IgnoreCase)
 
                   If truer.IsMatch(sourceProductName) Then
                      ' Single match
@@ -719,6 +717,8 @@ Public Class EZTwainManager
       Catch ex As Exception
          Throw ex
       Finally
+         If mcObjCollection IsNot Nothing Then mcObjCollection.Dispose()
+         If mcObjSearcher IsNot Nothing Then mcObjSearcher.Dispose()
          mcScope = Nothing
          mcObjQuery = Nothing ' Garbage Collected
       End Try

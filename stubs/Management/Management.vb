@@ -115,6 +115,8 @@ Namespace System.Management
     End Class
 
     Public Class ManagementObjectSearcher
+        Inherits ComponentModel.Component
+
         Private ReadOnly mQuery As ObjectQuery
 
         Public Sub New(ByVal scope As ManagementScope, ByVal query As ObjectQuery)
