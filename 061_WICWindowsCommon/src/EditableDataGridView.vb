@@ -1389,9 +1389,13 @@ Public Class EditableDataGridView
         ElseIf Me.CancelButton IsNot Nothing Then
             ' Stop reporting data changes while the CancelButton is clicked.
             Me.SuppressDataChanges = True
-            If Me.CancelButton.Visible AndAlso Me.CancelButton.Enabled Then
-                Me.CancelButton.PerformClick()
-            End If
+            Try
+                If Me.CancelButton.Visible AndAlso Me.CancelButton.Enabled Then
+                    Me.CancelButton.PerformClick()
+                End If
+            Finally
+                Me.SuppressDataChanges = False
+            End Try
 
         End If
 
@@ -1728,9 +1732,9 @@ Public Class EditableDataGridView
             Me.SuppressDataChanges = True
             Me.SuspendPaint()
 
-            Rows.Clear()
             Me.DataSource = Nothing
             Me.BindingContext = Nothing
+            Rows.Clear()
 
             ' MERGE SCHEMA
             If dtData IsNot Nothing Then
@@ -2035,7 +2039,7 @@ Public Class EditableDataGridView
             Next
 
             For Each objColumn In Columns
-                If Not objColumns.Contains(objColumn.Name) Then
+                If Not objColumns.Exists(Function(s) String.Equals(s, objColumn.Name, StringComparison.InvariantCultureIgnoreCase)) Then
                     objColumn.DisplayIndex = intDisplayIndex
                     objColumn.Visible = False
                     intDisplayIndex += 1
@@ -2182,8 +2186,8 @@ Public Class EditableDataGridView
     Public Sub AddRow(BusinessObject As DRALENIA.BPDS.BusinessObject)
         Dim oRow As New DataGridViewRow()
         oRow.CreateCells(Me)
-        Me.Rows.Add(oRow)
-        Me.UpdateRow(Me.Rows.Count - 1, BusinessObject)
+        Dim intRowIndex As Integer = Me.Rows.Add(oRow)
+        Me.UpdateRow(intRowIndex, BusinessObject)
     End Sub
 
     ''' <summary>
