@@ -26,7 +26,7 @@ Public Class FieldParameterManager
 
         ' intIndex is never set, so only the first matching row counts; a "Y" in either
         ' staterequired or value makes the field required.
-        If rows(intIndex)("staterequired") = "Y" Or rows(intIndex)("value") = "Y" Then
+        If Convert.ToString(rows(intIndex)("staterequired")) = "Y" Or Convert.ToString(rows(intIndex)("value")) = "Y" Then
             'Field is required
             Return True
         End If
