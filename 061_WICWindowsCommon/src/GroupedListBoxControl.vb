@@ -226,7 +226,9 @@ Public Class GroupedListBoxControl
             Try
                 Dim currentIndex As Integer = Me.CaretIndex
                 Me.BeginUpdate()
-                SelectGroup("" & Me.GetItemProperty(currentIndex, GroupMember), Me.GetSelected(currentIndex))
+                If (currentIndex >= 0 AndAlso currentIndex < Me.Items.Count) Then
+                    SelectGroup("" & Me.GetItemProperty(currentIndex, GroupMember), Me.GetSelected(currentIndex))
+                End If
             Finally
                 EndUpdate()
             End Try
