@@ -131,6 +131,7 @@ Public Class HaloSafe
                     Me.Value = value
                 End If
             Catch ex As Exception
+                m_pform = GetParentForm()
                 If Not m_pform Is Nothing Then
                     m_pform.HandleException(ex, m_pform.Text)
                 End If
@@ -212,7 +213,7 @@ Public Class HaloSafe
 
                 For Each row As UltraGridRow In Me.Rows
                     If Not row.Hidden Then
-                        g = Me.CreateGraphics
+                        If g Is Nothing Then g = Me.CreateGraphics
                         'need to measure the width of each row and see if any require a wider drop down width
                         calcWidth = CType(g.MeasureString(row.Cells("Description").Value.ToString, Me.Font), SizeF).Width
                         ' The width only grows: it never goes below the current DropDownWidth
