@@ -63,6 +63,7 @@ Public Class ImagingUtils
                 MyZipCompress = Nothing
             End Try
         End If
+        If arrContents Is Nothing Then arrContents = New Byte() {}
         Using MyMemoryStream As New System.IO.MemoryStream(arrContents)
             PreviewFile(MyMemoryStream, Extension)
         End Using
