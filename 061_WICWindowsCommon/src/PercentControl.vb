@@ -257,6 +257,9 @@ Public Class PercentControl
             End If
         Next
 
+        'nothing was accepted, so leave the text and selection as they were
+        If iInsertionPointRow = iInsertionPoint Then Return
+
         'OK, make the insertion by joining the bits up
         'from left to right
         MyBase.Text = sBeforeInsert & sAfterInsert & If(bWasAfterNumber, "%", "")
