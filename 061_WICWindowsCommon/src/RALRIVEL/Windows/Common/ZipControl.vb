@@ -31,14 +31,18 @@ Public Class ZipControl
     ''' True only for nine digits. A five-digit entry passes only after Validating has padded it.
     ''' </summary>
     Public Function IsValid() As Boolean
+        Dim TextMaskBak As MaskFormat = Me.TextMaskFormat
         If Me.TextMaskFormat <> MaskFormat.ExcludePromptAndLiterals Then
-            Dim TextMaskBak As MaskFormat = Me.TextMaskFormat
             Me.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
         End If
-        If Me.Text.Trim.Length = 9 Then
-            Return True
-        End If
-        Return False
+        Try
+            If Me.Text.Trim.Length = 9 Then
+                Return True
+            End If
+            Return False
+        Finally
+            Me.TextMaskFormat = TextMaskBak
+        End Try
     End Function
 
 End Class
