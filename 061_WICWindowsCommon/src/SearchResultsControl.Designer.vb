@@ -108,7 +108,7 @@ Partial Class SearchResultsControl
         Me.btnCopy.Name = "btnCopy"
         Me.btnCopy.Size = New System.Drawing.Size(75, 23)
         Me.btnCopy.TabIndex = 3
-        Me.btnCopy.Text = "C&opy"
+        Me.btnCopy.Text = "&Copy"
         '
         'btnEdit
         '
