@@ -364,13 +364,13 @@ Public Class SearchResultsControl
         Return Value
     End Function
     ''' <summary>
-    ''' Inside the grid the value starts True, so a handler must clear it for the row to be treated
-    ''' as not in use when Delete is clicked.
+    ''' Inside the grid the value starts True when a handler is attached, so the handler must clear it
+    ''' for the row to be treated as not in use when Delete is clicked; with no handler it is not in use.
     ''' </summary>
     Protected Overridable Function OnRecordInUse(ByVal Rowindex As Integer) As Boolean
         Dim Value As Boolean = False
         If 0 <= Rowindex AndAlso Rowindex < dgvResults.Rows.Count Then
-            Value = True
+            Value = RecordInUseEvent IsNot Nothing
             RaiseEvent RecordInUse(Me, Rowindex, Value)
         End If
         Return Value
