@@ -181,6 +181,7 @@ Public Class SignatureDeviceController
             'Return tablet model numbers of connected pad: 0=NoPad, 1=TL755, 2=TL776A, 3=TL775C, 4=TL755GS, 5=TL766SE
             Dim tabletModelNum As Integer = BusinessRules.GetTabletModelNumber
             mDevice.SetTabletState(0)
+            mfrmLCDWindow.Dispose()
             mfrmLCDWindow = Nothing
             ' Only models 2 and 1 are mapped. Any other model leaves mPadType at its default.
             If tabletModelNum = 2 Then  '4x5 Pad
@@ -227,7 +228,6 @@ Public Class SignatureDeviceController
 #Region " Public Methods "
 
     Public Sub OpenDevice()
-        Dim hBMP As System.IntPtr
         Dim BMP As Bitmap
         Try
             If mfrmLCDWindow Is Nothing Then
@@ -244,7 +244,6 @@ Public Class SignatureDeviceController
                 .SetImageYSize(400)
                 .SetTabletState(1)
                 BMP = mSignatureScreen
-                hBMP = BMP.GetHbitmap
                 ' Destination 1 stores the signature screen in the pad's background memory.
                 ' DisplaySignatureScreen shows it with LCDRefresh mode 2, so OpenDevice must run
                 ' first.
@@ -293,6 +292,7 @@ Public Class SignatureDeviceController
             ' builds its own device for that reason.
             If Not mfrmLCDWindow Is Nothing Then
                 mfrmLCDWindow.Dispose()
+                mfrmLCDWindow = Nothing
             End If
 
         Catch ex As System.Exception
@@ -578,7 +578,9 @@ Public Class SignatureDeviceController
         device.SetImageFileFormat(4)
         device.SetJustifyMode(5)
         device.SetSigString(signatureData)
-        Return device.GetSigImage()
+        Dim img As System.Drawing.Image = device.GetSigImage()
+        device.Dispose()
+        Return img
     End Function
 
     ''' <summary>
