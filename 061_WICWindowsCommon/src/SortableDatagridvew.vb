@@ -59,11 +59,17 @@ Public Class SortableDatagridvew
         ' itself hold the new order. Rows without a bound item, such as the new-row line, are
         ' skipped.
         Dim mdt As DataTable = dv.Table.Clone
+        Dim lstShown As New HashSet(Of DataRow)
 
         For Each rp As DataGridViewRow In sortedRows
             If (rp.DataBoundItem IsNot Nothing) Then
                 mdt.ImportRow((TryCast(rp.DataBoundItem, DataRowView)).Row)
+                lstShown.Add((TryCast(rp.DataBoundItem, DataRowView)).Row)
             End If
+        Next
+        ' Rows outside the view, including deleted ones, follow in their current order.
+        For Each dr As DataRow In dv.Table.Rows
+            If Not lstShown.Contains(dr) Then mdt.ImportRow(dr)
         Next
 
         dv.Table.Rows.Clear()
@@ -80,11 +86,21 @@ Public Class SortableDatagridvew
         Dim dv As DataView = DirectCast(DirectCast(bs.Current, DataRowView).DataView, DataView)
         Dim lstInvisible As List(Of Integer)
         Dim mdt As DataTable = dv.Table.Clone
+        Dim lstShown As New HashSet(Of DataRow)
+        Dim importedRows As New List(Of DataGridViewRow)
 
 
         lstInvisible = New List(Of Integer)
         For Each rp As DataGridViewRow In sortedRows
-            If (rp.DataBoundItem IsNot Nothing) Then mdt.ImportRow((CType(rp.DataBoundItem, DataRowView)).Row)
+            If (rp.DataBoundItem IsNot Nothing) Then
+                mdt.ImportRow((CType(rp.DataBoundItem, DataRowView)).Row)
+                lstShown.Add((CType(rp.DataBoundItem, DataRowView)).Row)
+                importedRows.Add(rp)
+            End If
+        Next
+        ' Rows outside the view, including deleted ones, follow in their current order.
+        For Each dr As DataRow In dv.Table.Rows
+            If Not lstShown.Contains(dr) Then mdt.ImportRow(dr)
         Next
         dv.Table.Rows.Clear()
         ' Cleared before the rows are re-added, so no current cell points at a row being replaced.
@@ -94,13 +110,13 @@ Public Class SortableDatagridvew
             dv.Table.ImportRow(dr)
             bs.SuspendBinding()
             ' Carries each row's hidden state over to the grid row at the same sorted position.
-            If (sortedRows(rowCount).Visible = False) Then
+            If (rowCount < importedRows.Count AndAlso importedRows(rowCount).Visible = False) Then
                 Me.Rows(rowCount).Visible = False
             End If
             bs.ResumeBinding()
             rowCount = rowCount + 1
         Next
-        Me.Rows(0).Visible = sortedRows(0).Visible
+        If importedRows.Count > 0 Then Me.Rows(0).Visible = importedRows(0).Visible
 
     End Sub
 
@@ -325,7 +341,12 @@ Public Class SortableDatagridvew
         ' Every entry must match; an empty filter matches every row. Each key must be a column
         ' name of this grid.
         For Each s As String In mDicFilter.Keys
-            If (R.Cells(s).Value <> mDicFilter(s)) Then Return False
+            Dim v As Object = R.Cells(s).Value
+            If IsDBNull(v) OrElse IsDBNull(mDicFilter(s)) Then
+                If Not (IsDBNull(v) AndAlso IsDBNull(mDicFilter(s))) Then Return False
+            ElseIf (v <> mDicFilter(s)) Then
+                Return False
+            End If
         Next
         Return True
     End Function
@@ -337,9 +358,10 @@ Public Class SortableDatagridvew
             If lstInvisible.Count > 0 Then
                 For Each r As DataGridViewRow In Me.Rows
                     If (r.Visible AndAlso lstInvisible.Contains(Getkey(r))) Then
-                        DataSource.SuspendBinding()
+                        Dim bm As BindingManagerBase = Me.BindingContext(DataSource, DataMember)
+                        bm.SuspendBinding()
                         r.Visible = False
-                        DataSource.ResumeBinding()
+                        bm.ResumeBinding()
                     End If
                 Next
             End If
