@@ -153,6 +153,10 @@ Public Class SpinControl
     If DecimalPlaces > 0 AndAlso NextValue = "." Then
       Return True
     End If
+    ' A lone "-" is accepted for the same reason when negative values are in range.
+    If Minimum < 0 AndAlso NextValue = "-" Then
+      Return True
+    End If
     ' The digits after the period must not exceed DecimalPlaces. With DecimalPlaces 2, "12.34"
     ' gives 5 - 2 = 3 and passes, while "12.345" gives 6 - 2 = 4 and is rejected.
     If DecimalPlaces > 0 AndAlso 0 <= nValuePeriod Then
@@ -160,10 +164,11 @@ Public Class SpinControl
         Return False
       End If
     End If
-    ' Any text that CDec cannot convert is rejected, as is any value outside Minimum and Maximum.
+    ' Any text that CDec cannot convert is rejected, as is a value that further digits cannot bring
+    ' into range: a positive one above Maximum or a negative one below Minimum.
     Try 'test using NumericUpDown range
       Dim dValue As Decimal = CDec(NextValue)
-      If dValue < Minimum OrElse Maximum < dValue Then
+      If (dValue >= 0 AndAlso Maximum < dValue) OrElse (dValue < 0 AndAlso dValue < Minimum) Then
         Return False
       End If
     Catch ex As Exception
@@ -353,19 +358,23 @@ Public Class SpinControl
   End Function
 
   ''' <summary>
-  ''' When text arrives invalid by another route, the change is undone and the clipboard is
-  ''' re-applied through the filter. The base event fires only for valid text.
+  ''' When text arrives invalid by another route, the change is undone and, if the change added
+  ''' text, the clipboard is re-applied through the filter. The base event fires only for valid text.
   ''' </summary>
   Protected Overrides Sub OnTextBoxTextChanged(ByVal source As Object, ByVal e As System.EventArgs)
     Dim bValid As Boolean = True
     If Not (TextBoxBase Is Nothing) Then
       If Not (IsInputValid(TextBoxBase.Text)) Then
         bValid = False
+        Dim sRejected As String = TextBoxBase.Text
         Try
           SuspendLayout()
           TextBoxBase.SuspendLayout()
           TextBoxBase.Undo()
-          ProcessClipboard()
+          ' Only a change that added text can have come from a paste.
+          If TextBoxBase.Text.Length < sRejected.Length Then
+            ProcessClipboard()
+          End If
         Finally
           TextBoxBase.ResumeLayout()
           ResumeLayout()
