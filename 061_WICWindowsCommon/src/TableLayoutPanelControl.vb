@@ -121,7 +121,7 @@ Public Class TableLayoutPanelControl
             Dim ctrl As System.Windows.Forms.Control = Me.GetControlFromPosition(columnIndex, nRowIndex)
             If Not (ctrl Is Nothing) Then
               ' A cell control is shown only when its row is also visible.
-              ctrl.Visible = value And Me.RowVisible(nRowIndex)
+              ctrl.Visible = value And (Me.RowVisible(nRowIndex) OrElse Me.RowStyles.Item(nRowIndex).SizeType <> SizeType.Absolute)
             End If
           Next
           ' The event is raised while layout is still suspended.
@@ -208,7 +208,7 @@ Public Class TableLayoutPanelControl
             Dim ctrl As System.Windows.Forms.Control = Me.GetControlFromPosition(nColumnIndex, rowIndex)
             If Not (ctrl Is Nothing) Then
               ' A cell control is shown only when its column is also visible.
-              ctrl.Visible = value And Me.ColumnVisible(nColumnIndex)
+              ctrl.Visible = value And (Me.ColumnVisible(nColumnIndex) OrElse Me.ColumnStyles.Item(nColumnIndex).SizeType <> SizeType.Absolute)
             End If
           Next
           Me.OnRowVisibleChanged(rowIndex)
