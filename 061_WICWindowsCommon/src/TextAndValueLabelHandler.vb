@@ -19,9 +19,11 @@ Public Class TextAndValueLabelHandler
       Return mParentControl
     End Get
     Set(ByVal value As Control)
+      If Not (mParentControl Is Nothing) Then
+        RemoveHandler mParentControl.Resize, AddressOf Me.SizeChanged
+        RemoveHandler mParentControl.SizeChanged, AddressOf Me.SizeChanged
+      End If
       mParentControl = value
-      RemoveHandler mParentControl.Resize, AddressOf Me.SizeChanged
-      RemoveHandler mParentControl.SizeChanged, AddressOf Me.SizeChanged
     End Set
   End Property
 
@@ -49,6 +51,10 @@ Public Class TextAndValueLabelHandler
   ''' items.
   ''' </summary>
   Public Sub Init()
+    For Each TIFOld As TextAndValueItem In mTextAndValueItems
+      TIFOld.lblText.Dispose()
+      TIFOld.lblValue.Dispose()
+    Next
     mTextAndValueItems.Clear()
     ClearControls()
   End Sub
@@ -102,7 +108,7 @@ Public Class TextAndValueLabelHandler
           End If
         Next
         nValueWidth = ParentControl.Width - nTextWidth
-        Dim nTop As Integer = 0
+        Dim nTop As Integer = mFirstControlTopPosition
         For Each TIF In mTextAndValueItems
           ' Suppressed items take no vertical space, and their labels were already hidden when
           ' they were created.
