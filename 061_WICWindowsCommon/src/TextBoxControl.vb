@@ -415,6 +415,7 @@ Public Class TextBoxControl
             ' Suppress errors while validating (this) key-stroke
             e.Handled = True
         End Try
+        MyBase.OnKeyPress(e)
     End Sub
 
     <SecurityPermission(SecurityAction.LinkDemand, Flags:=SecurityPermissionFlag.UnmanagedCode), _
@@ -444,7 +445,7 @@ Public Class TextBoxControl
             Case Keys.Control Or Keys.Delete
                 ' 20052: Process CTRL+DEL as a Clear.
                 ' 20853: Clear the entire contents of the text box.
-                Me.Clear()
+                If (Me.Enabled) Then Me.Clear()
                 Return True
             '18587. Process CTRL+Z to Undo
             Case Keys.Control Or Keys.Z
