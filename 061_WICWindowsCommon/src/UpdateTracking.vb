@@ -187,8 +187,11 @@ Imports System.IO
             If File.Exists(FromFile) Then
                 'Get the XML document from the file by loading it and deserializing it into our object
                 Dim mSR As New StreamReader(FromFile)
-                mClientVersion = SerializerInstance.Deserialize(mSR)
-                mSR.Close()
+                Try
+                    mClientVersion = SerializerInstance.Deserialize(mSR)
+                Finally
+                    mSR.Close()
+                End Try
                 mSR = Nothing
                 ' Set after Deserialize because the XML never carries this field.
                 mClientVersion.mFileName = FromFile
