@@ -87,9 +87,9 @@ Public Class ctlAvailableBFItems
             If lstBreastfeeding.SelectedItems.Count > 0 Then
                 For index As Integer = 0 To lstBreastfeeding.SelectedItems.Count - 1
                     If objStringBuilder.Length Then
-                        Call objStringBuilder.Append("," + lstBreastfeeding.SelectedItems(index) + "~" + lstBreastfeeding.SelectedItems(index).ProductId)
+                        Call objStringBuilder.Append("," & lstBreastfeeding.GetItemText(lstBreastfeeding.SelectedItems(index)) & "~" & lstBreastfeeding.SelectedItems(index).ProductId)
                     Else
-                        Call objStringBuilder.Append(lstBreastfeeding.SelectedItems(index) + "~" + lstBreastfeeding.SelectedItems(index).ProductId)
+                        Call objStringBuilder.Append(lstBreastfeeding.GetItemText(lstBreastfeeding.SelectedItems(index)) & "~" & lstBreastfeeding.SelectedItems(index).ProductId)
                     End If
                 Next
             End If
