@@ -757,8 +757,7 @@ Public NotInheritable Class ctlContactManager
 
                 If txtEMailAddress2.Text.Trim.Length > 0 Then
 
-                    If Not WIC.Common.Utilities.IsEmailAddressValid(txtEMailAddress2.Text.Trim) AndAlso _
-                        fpm.IsFieldRequired(scrn, GetRequiredFeature(Me.DisplayType, "Email2")) Then
+                    If Not WIC.Common.Utilities.IsEmailAddressValid(txtEMailAddress2.Text.Trim) Then
 
                         rules.Add(0, ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.DateMustBeValid).Replace("{Control Label}", lblEMailAddress2.Text), "", CType(txtEMailAddress2.Tag, String))
 
