@@ -90,14 +90,13 @@ Public Class ctlDataGridViewWithAcceptCancel
 
         Try
 
-            ' The walk stops only at a control whose direct base type is named Form; a form
-            ' derived more deeply is passed over. A type with that name that is not a Windows
-            ' Forms form fails the cast, and the catch ends the search silently.
+            ' The walk stops at the first control that is a form, however deeply its type is
+            ' derived.
             ctrl = Me.Parent
             While ctrl IsNot Nothing
                 'find the first parent form
-                If ctrl.GetType.BaseType.Name = GetType(Form).Name Then
-                    pform = ctrl
+                If TypeOf ctrl Is Form Then
+                    pform = CType(ctrl, Form)
 
                     ' A disposed form, or one without a cancel button, gets no click, but the walk
                     ' still stops there.
@@ -111,8 +110,9 @@ Public Class ctlDataGridViewWithAcceptCancel
             End While
 
         Catch ex As Exception
-            'assume the error is from the cast attempt
-            ' so we can just eat it here
+            'errors from the button's click handler are passed on
+            ' to the caller
+            Throw
         End Try
 
     End Sub
@@ -133,8 +133,8 @@ Public Class ctlDataGridViewWithAcceptCancel
             ctrl = Me.Parent
             While ctrl IsNot Nothing
                 'find the first parent form
-                If ctrl.GetType.BaseType.Name = GetType(Form).Name Then
-                    pform = ctrl
+                If TypeOf ctrl Is Form Then
+                    pform = CType(ctrl, Form)
 
                     ' A disposed form, or one without an accept button, gets no click, but the
                     ' walk still stops there.
@@ -148,8 +148,9 @@ Public Class ctlDataGridViewWithAcceptCancel
             End While
 
         Catch ex As Exception
-            'assume the error is from the cast attempt
-            ' so we can just eat it here
+            'errors from the button's click handler are passed on
+            ' to the caller
+            Throw
         End Try
 
     End Sub
