@@ -103,7 +103,7 @@ Public Class ctlReportDestinationWithExcel
             Me.rdoSendToPrinter.Location = New Point(56, 56)
             Me.rdoSaveAsPDF.Location = New Point(248, 24)
             Me.rdoSaveasExcel.Location = New Point(248, 56)
-            Me.grpReportDestination.Size = New Size(92, 490)
+            Me.grpReportDestination.Size = New Size(490, 92)
             Me.Invalidate()
         Else
             ' With the designer widths 120, 120, 96 and 128, the buttons land at 14, 148, 282 and
