@@ -124,7 +124,7 @@ Public Class ctlValueControl
 
 
     ''' <summary>
-    ''' Returns False for blank or unparsable text or an out-of-range value; otherwise Text is
+    ''' Returns BlankOK for blank text and False for unparsable text or an out-of-range value; otherwise Text is
     ''' rewritten in mFormatString. The limits are exclusive, so with MaxValue 9999999 the value
     ''' 9999999 itself fails.
     ''' </summary>
@@ -134,7 +134,7 @@ Public Class ctlValueControl
         Dim blah As Decimal
 
         sKey = Me.Text
-        If sKey.Trim = "" Then Return False
+        If sKey.Trim = "" Then Return Me.BlankOK
         If sKey = "" Then
             Return Me.BlankOK
         End If
@@ -145,7 +145,7 @@ Public Class ctlValueControl
             If sKey.EndsWith("%") Then sKey = sKey.Substring(0, sKey.Length - 1)
 
             If Decimal.TryParse(sKey, blah) AndAlso blah < MaxValue AndAlso blah > MinValue Then
-                Me.Text = Format(blah, mFormatString)
+                Me.Text = Format(blah / 100D, mFormatString)
             Else
                 Return False
             End If
