@@ -96,12 +96,14 @@ Public Class frmAbout
 
             If Not reg Is Nothing Then
                 msinfo = reg.GetValue("Path")
+                reg.Close()
             End If
 
             If msinfo Is Nothing Then
                 reg = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Shared Tools Location")
                 If Not reg Is Nothing Then
                     msinfo = reg.GetValue("MSInfo")
+                    reg.Close()
                     If Not msinfo Is Nothing Then
                         ' This value holds a folder, so the file name is appended; the first
                         ' location holds the full file path.
