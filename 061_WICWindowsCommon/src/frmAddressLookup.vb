@@ -67,6 +67,7 @@ Public Class frmAddressLookup
             AndAlso cboState.SelectedIndex = -1 _
             AndAlso umeZip.Text.Length = 0 Then
                 mResultsTable = New DataTable
+                dgvAddresses.DataSource = mResultsTable
                 MsgBox("Please specify search criteria.", MsgBoxStyle.Exclamation, Me.Text)
                 Exit Sub
             End If
