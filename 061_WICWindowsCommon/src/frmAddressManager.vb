@@ -255,18 +255,26 @@ Public Class frmAddressManager
                     'If an address record for the selected ref type is in the list, the list will be updated with the current values
                     'If the address doesnt exist, then a new address is assigned an address ID
                     Dim dr As WIC.Utilities.dsAddressesAndContacts.AddressesRow
+                    Dim found As Boolean = False
                     For Each dr In AddressAndContactsDs.Addresses.Rows
                         ' A row matches on cross-reference ID, or on table, key and
-                        ' case-insensitive address type. If nothing matches, the collection is
-                        ' unchanged and newAddressID stays 0.
+                        ' case-insensitive address type. If nothing matches, a new row is
+                        ' added from the control's address.
                         If dr.AddressCrossRefID = CtlAddressManager1.Address.AddressCrossRefID Or (dr.TableName = CtlAddressManager1.Address.TableName AndAlso _
                                                 dr.TableKey = CtlAddressManager1.Address.TableKey AndAlso _
                                                 dr.AddressType.ToUpper = CtlAddressManager1.Address.AddressType.ToUpper) Then
                             dr.ItemArray = CtlAddressManager1.Address.ItemArray
                             newAddressID = dr.AddressID
+                            found = True
                             Exit For
                         End If
                     Next
+                    If Not found Then
+                        dr = AddressAndContactsDs.Addresses.NewAddressesRow
+                        dr.ItemArray = CtlAddressManager1.Address.ItemArray
+                        newAddressID = dr.AddressID
+                        AddressAndContactsDs.Addresses.AddAddressesRow(dr)
+                    End If
                 End If
                 'Update the Address Ds
                 If AddressDS.Tables.Count = 1 Then
