@@ -65,6 +65,7 @@ Partial Public Class frmContactLookup
             ' Blank or whitespace-only criteria never reach the service.
             If txtFirstName.Text.Trim.Length = 0 AndAlso txtMiddleInitial.Text.Trim.Length = 0 AndAlso txtLastName.Text.Trim.Length = 0 Then
                 mResultsTable = New DataTable
+                dgvContacts.DataSource = mResultsTable
                 MsgBox("Please specify search criteria.", MsgBoxStyle.Exclamation, Me.Text)
                 Exit Sub
             End If
