@@ -450,7 +450,7 @@ Public Class frmCreateHealthNote
             End If
 
 
-            txtNoteText.Text = Me.mNoteText.ToString.Replace(ControlChars.Lf, ControlChars.CrLf)
+            txtNoteText.Text = Me.mNoteText.ToString.Replace(ControlChars.CrLf, ControlChars.Lf).Replace(ControlChars.Lf, ControlChars.CrLf)
 
         Catch ex As Exception
             Throw ex
