@@ -343,7 +343,7 @@ Partial Public Class frmDefaultPrinters
                 cboChecksSource.Enabled = True
                 AddTrays(Me.cboChecksSource, PrinterInfo.GetPrinterTrays(Me.cboChecks.Text))
                 ' Every printer change resets the tray to the first one the printer reports.
-                Me.cboChecksSource.SelectedIndex = 0
+                If Me.cboChecksSource.Items.Count > 0 Then Me.cboChecksSource.SelectedIndex = 0
             Else
                 cboChecksSource.DataSource = Nothing
                 cboChecksSource.Enabled = False
@@ -495,7 +495,7 @@ Partial Public Class frmDefaultPrinters
 
             If bolShowDialog Then
 
-                Dim dlg As New frmDefaultPrinters()
+                Using dlg As New frmDefaultPrinters()
 
                 dlg.DocumentType = printerType
                 dlg.PrinterSettings = objUserSetting.DefaultSettings.PrinterSettings
@@ -506,6 +506,7 @@ Partial Public Class frmDefaultPrinters
                     objUserSetting.DefaultSettings.PrinterSettings = dlg.PrinterSettings
                     objSettingsManager.SaveSettings(objUserSetting)
                 End If
+                End Using
 
             End If
 
@@ -602,10 +603,10 @@ Partial Public Class frmDefaultPrinters
             objTrayCollection = PrinterInfo.GetPrinterTrays(objPrinter.PrinterName)
 
             If objTrayCollection.Count > objPrinter.TrayNumber Then
-                Return CInt(Val(objTrayCollection.Item(objPrinter.TrayNumber)))
+                Return objPrinter.TrayNumber
             End If
 
-            Return CInt(Val(objTrayCollection.Item(0)))
+            Return 0
         Else
             Return 0
 
