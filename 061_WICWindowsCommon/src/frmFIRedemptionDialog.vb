@@ -409,7 +409,7 @@ Public Class frmFIRedemptionDialog
                 ' Compared as numbers, so any year after the current one is rejected.
                 If CDbl(Me.nupYear.Text) > System.DateTime.Today.Year Then
                     mBrokenRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(CType(ResourceId.DateMustLessThanToday_10443, Decimal)).Replace("{Control Label}", Me.lblYear.Text), "", CType(Me.nupYear.Tag, String))
-                ElseIf Me.nupYear.Text < "1900" Then
+                ElseIf CDbl(Me.nupYear.Text) < 1900 Then
                     mBrokenRules.Add(Rule.LevelTypeEnum.Error, mResourceManager.GetString(CType(ResourceId.YearLessThanFormatValue_10478, Decimal)).Replace("{Control Label}", Me.lblYear.Text), "", CType(Me.nupYear.Tag, String))
                 ElseIf CDbl(Me.nupYear.Text) = System.DateTime.Today.Year Then
                     If Me.cboMonth.SelectedValue > System.DateTime.Today.Month Then
