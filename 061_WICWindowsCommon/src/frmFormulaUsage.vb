@@ -458,7 +458,7 @@ Public Class frmFormulaUsage
         ' check applies instead.
         If mLessThanOrEqualPCCurrentYear Then
 
-            If nudYear.Text.Trim <> "" Then
+            If nudYear.Text.Trim <> "" AndAlso cboMonth.SelectedIndex <> -1 Then
                 ' Applies only when the year is capped. It compares the last day of the chosen
                 ' month with the stored month-end date. For example, with a month-end of
                 ' 3/31/2024, choosing April 2024 gives 4/30/2024, which is later, so it is
