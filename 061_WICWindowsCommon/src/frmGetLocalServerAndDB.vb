@@ -54,6 +54,7 @@ Public Class frmGetLocalServerAndDB
         Try
             Dim ServerName As String = cboLocalMIMETOServer.Text
             Dim DatabaseName As String = cboDatabase.Text
+            Dim HandlerRemoved As Boolean = False
             
             ' Nothing compares equal to "" in Visual Basic, so this is true when typed text
             ' matches no bound server.
@@ -61,6 +62,7 @@ Public Class frmGetLocalServerAndDB
                 ' Adding to the bound table can raise TextChanged, which would refilter
                 ' cboDatabase before its SelectedValue and Text are checked below.
                 RemoveHandler cboLocalMIMETOServer.TextChanged, AddressOf cboLocalMIMETOServer_TextChanged
+                HandlerRemoved = True
                 dsOldValues.Tables("Servers").Rows.Add(cboLocalMIMETOServer.Text)
             End If
 
@@ -69,20 +71,25 @@ Public Class frmGetLocalServerAndDB
                 dsOldValues.Tables("Databases").Rows.Add(New String() {ServerName, DatabaseName})
             End If
 
+            If HandlerRemoved Then
+                AddHandler cboLocalMIMETOServer.TextChanged, AddressOf cboLocalMIMETOServer_TextChanged
+            End If
 
-            ' Rows are encrypted in place, so from here on the dataset holds ciphertext;
-            ' LoadAlreadyEnteredData decrypts it on the next read.
-            For Each ServerRow As DataRow In dsOldValues.Tables("Servers").Rows
+
+            ' Rows are encrypted in a copy, so the bound dataset keeps plain text;
+            ' LoadAlreadyEnteredData decrypts the file on the next read.
+            Dim dsToSave As DataSet = dsOldValues.Copy()
+            For Each ServerRow As DataRow In dsToSave.Tables("Servers").Rows
                 ServerRow("Name") = Encrypt(CStr(ServerRow("Name")))
             Next
 
-            For Each DatabaseRow As DataRow In dsOldValues.Tables("Databases").Rows
+            For Each DatabaseRow As DataRow In dsToSave.Tables("Databases").Rows
                 DatabaseRow("ServerName") = Encrypt(CStr(DatabaseRow("ServerName")))
                 DatabaseRow("DatabaseName") = Encrypt(CStr(DatabaseRow("DatabaseName")))
             Next
 
             'Save the server and database information into the xml file
-            dsOldValues.WriteXml(XmlFileName, XmlWriteMode.WriteSchema)
+            dsToSave.WriteXml(XmlFileName, XmlWriteMode.WriteSchema)
 
             'set the values of the -T1 and -T2 variables into the contents of the file
             Dim FirstHalfOfString As String = FileContents.Substring(0, FileContents.ToUpper.IndexOf("<T1>") + 4)
