@@ -196,6 +196,7 @@ Public Class frmIncomeEligibilityDialog : Inherits frmReportDialogWithDestinatio
                     End With
                 End If
             Else
+                Me.cboClinic.DataSource = Nothing
                 Me.cboClinic.Text = ""
                 Me.cboClinic.Enabled = False
             End If
