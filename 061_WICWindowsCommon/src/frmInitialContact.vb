@@ -471,8 +471,16 @@ Public Class frmInitialContact
                         Me.cbMigrantInitContact.Checked = False
                     End If
 
-                    Me.uccInitialContactDate.Value = Me.CurrentInitialContact.InitialContactDate
-                    Me.uccAppointmentOfferedDate.Value = Me.CurrentInitialContact.AppointmentOfferredDate
+                    If Me.CurrentInitialContact.InitialContactDate = Date.MinValue Then
+                        Me.uccInitialContactDate.Value = DBNull.Value
+                    Else
+                        Me.uccInitialContactDate.Value = Me.CurrentInitialContact.InitialContactDate
+                    End If
+                    If Me.CurrentInitialContact.AppointmentOfferredDate = Date.MinValue Then
+                        Me.uccAppointmentOfferedDate.Value = DBNull.Value
+                    Else
+                        Me.uccAppointmentOfferedDate.Value = Me.CurrentInitialContact.AppointmentOfferredDate
+                    End If
                     Me.txtCommentText.Text = Me.CurrentInitialContact.Comments
 
                     ' A stored contact can be edited only on the day it was created; after that it
