@@ -26,8 +26,8 @@ Partial Friend Class frmLCDWindow
     Private Sub frmLCDWindow_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CtlTopazLcdInterface1.Top = 0
         CtlTopazLcdInterface1.Left = 0
-        Me.Height = CtlTopazLcdInterface1.Height
-        Me.Width = CtlTopazLcdInterface1.Width
+        Me.Height = CtlTopazLcdInterface1.Height + (Me.Height - Me.ClientSize.Height)
+        Me.Width = CtlTopazLcdInterface1.Width + (Me.Width - Me.ClientSize.Width)
 
     End Sub
 End Class
