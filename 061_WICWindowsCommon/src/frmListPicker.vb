@@ -77,7 +77,9 @@ Partial Public Class frmListPicker
     End Sub
 
     Private Sub lbData_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbData.DoubleClick
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        If lbData.SelectedIndex > -1 Then
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        End If
 
     End Sub
 
