@@ -237,7 +237,7 @@ Public Class frmNotes
 
             ' Now print the Subject, Date Created and Staff Member
             ' The CRLF at the beginning of these prints the information on the 3rd line.
-            e.Graphics.DrawString(" ", fnt, Brushes.Black, PrintDocument.DefaultPageSettings.Margins.Left, lineHeight, New StringFormat)
+            e.Graphics.DrawString(" ", fnt, Brushes.Black, PrintDocument.DefaultPageSettings.Margins.Left, lineHeight)
 
 
             ' The body is built only on the first page. Later pages print the remainder held
@@ -281,7 +281,8 @@ Public Class frmNotes
 
             linesPerPage = CInt(printableHeight / fnt.Height)
 
-            strFormat = New StringFormat()
+            strFormat.Dispose()
+            strFormat = New StringFormat(StringFormatFlags.LineLimit)
 
             ' The fifth argument receives the number of characters that fit in the area, not a
             ' line count. The Substring below drops exactly those characters, so the next page
@@ -302,8 +303,10 @@ Public Class frmNotes
                 mCurrentPageIndex += lineCount
             End If
             rectPrintingArea = Nothing
+            strFormat.Dispose()
             strFormat = Nothing
 
+            fnt.Dispose()
             fnt = Nothing
 
         Catch exc As Exception
@@ -327,7 +330,7 @@ Public Class frmNotes
                 ' A multiline TextBox breaks lines only on CR+LF, so bare LF characters are
                 ' widened here. The grid row number indexes mHealthNotes directly, so the grid
                 ' must stay bound to that same list in the same order.
-                txtNoteText.Text = Replace(mHealthNotes(dgViewNotes.CurrentCell.RowNumber).Text, vbLf, ControlChars.CrLf)
+                txtNoteText.Text = Replace(Replace(mHealthNotes(dgViewNotes.CurrentCell.RowNumber).Text, ControlChars.CrLf, vbLf), vbLf, ControlChars.CrLf)
             End If
 
         Catch exc As Exception
