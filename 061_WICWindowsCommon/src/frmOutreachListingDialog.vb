@@ -18,6 +18,7 @@ Public Class frmOutreachListingDialog
     Private mResourceManager As New ResourceManager
     Private Const FormTitle As String = "Generate Outreach Listing Report"
     Private Const AllRecords As String = "(all)"
+    Private mHelpNameSpace As String
 
     Public Const Avery4013 As String = "4013"
     Public Const Avery5160 As String = "5160"
@@ -46,8 +47,9 @@ Public Class frmOutreachListingDialog
 
     Public WriteOnly Property HelpNameSpace() As String
         Set(ByVal Value As String)
-            ' The value is relative to the application folder. Load also sets HelpNamespace, so a
-            ' value given before the form loads is replaced.
+            ' The value is relative to the application folder. Load keeps a value given before
+            ' the form loads.
+            mHelpNameSpace = Value
             Me.HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory _
                                             & Value
         End Set
@@ -118,7 +120,7 @@ Public Class frmOutreachListingDialog
             ClearHalo()
 
             'County is required
-            If cboCounty.SelectedIndex = -1 Then
+            If cboCounty.SelectedIndex <= 0 Then
                 mBrokenRules.Add(Rule.LevelTypeEnum.lteError, _
                                     mResourceManager.GetString(ResourceManager.eMessageTypes.iRequiredErrorMessage).Replace("{Control Label}", lblCounty.Text), _
                                         "", _
@@ -204,9 +206,11 @@ Public Class frmOutreachListingDialog
         Me.Cursor = Cursors.WaitCursor
 
         Try
-            HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory _
+            If mHelpNameSpace Is Nothing Then
+                HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory _
                                             & WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.meWICData, _
                                                                                         WIC.Common.HelpIntegration.MainExecutableModeEnum.memStandardMode)
+            End If
             Initialize()
 
         Catch ex As Exception
