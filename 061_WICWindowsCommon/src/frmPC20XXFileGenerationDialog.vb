@@ -95,7 +95,7 @@ Public Class frmPC20XXFileGenerationDialog
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        Dim frmGeneratePCFile As frmGeneratePCFile
+        Dim frmGeneratePCFile As frmGeneratePCFile = Nothing
         Dim utils As DRALENIA.BPDS.DataAccess.Translator
         Dim uDAUSDADataItems As WIC.CaseloadMgmt.USDADataItems
 
@@ -124,6 +124,7 @@ Public Class frmPC20XXFileGenerationDialog
         Finally
             utils = Nothing
             uDAUSDADataItems = Nothing
+            If frmGeneratePCFile IsNot Nothing Then frmGeneratePCFile.Dispose()
             ' The cursor is reset in Finally so a failed check cannot leave it waiting.
             Me.Cursor = Cursors.Default
         End Try
