@@ -278,7 +278,7 @@ Public Class frmProgressDialog
                 End If
                 Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                 Me.Close()
-            ElseIf TypeOf (e.Result) Is String Then
+            Else
                 ' Fills the bar before closing, since the reported percentages may stop short of
                 ' 100.
                 Me.ProgressBar1.Value = Me.ProgressBar1.Maximum
