@@ -157,6 +157,8 @@ Public Class frmReportDialogWithMonthYearRange
                 End With
                 Dim lProcessControl As New ProcessControl
                 If mMonthFrequency = MonthFrequencyEnum.Quarterly Then
+                    Dim lTranslator As New Translator
+                    lTranslator.fromXML(WIC.ServiceAgents.ServiceInstance.SystemServices.GetProcessControlInfo(), lProcessControl)
                     If Today.Month.Equals(lProcessControl.CalendarCurrentQtrStartDate.Month) Then
                         cboMonthBegin.SelectedValue = Today.Month
                         cboMonthEnd.SelectedValue = Today.Month
