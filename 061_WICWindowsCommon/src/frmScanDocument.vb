@@ -732,7 +732,7 @@ Partial Public Class frmScanDocument
         Try
             '<Store Working Image Handle>
             hTemp = IntPtr.Zero
-            If (Me.EZTwain.DIB_PixelType(hTemp) <> EZTwainManager.TwainPixelType.BlackWhite) AndAlso (dpi_to_use > 0) Then
+            If (Me.EZTwain.DIB_PixelType(hDib) <> EZTwainManager.TwainPixelType.BlackWhite) AndAlso (dpi_to_use > 0) Then
                 '<Check for Automatic Scanning at 300 DPI (Use Default DPI = 300)>
                 Dim nXDPI As Integer = Me.EZTwain.DIB_XResolution(hDib) 'Current Image X-DPI
                 Dim nYDPI As Integer = Me.EZTwain.DIB_YResolution(hDib) 'Current Image Y-DPI
@@ -1045,6 +1045,8 @@ Partial Public Class frmScanDocument
 
         Finally
             '<Clean Up Working Variables>
+            If objCollection IsNot Nothing Then objCollection.Dispose()
+            If objSearcher IsNot Nothing Then objSearcher.Dispose()
             objScopeConnection = Nothing
             objOquery = Nothing
 
