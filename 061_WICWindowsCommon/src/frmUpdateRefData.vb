@@ -6,6 +6,7 @@ Imports WIC.Common
 Public Class frmUpdateRefData
     Inherits System.Windows.Forms.Form
     Public Reset As Boolean = False
+    Private mRefreshStarted As Boolean = False
 #Region " Windows Form Designer generated code "
 
     Public Sub New()
@@ -66,6 +67,8 @@ Public Class frmUpdateRefData
     ''' the form always closes.
     ''' </summary>
     Protected Overrides Sub OnActivated(ByVal e As System.EventArgs)
+        If mRefreshStarted Then Return
+        mRefreshStarted = True
         Dim settings As New SessionSettings()
         Dim origCursor As Cursor = Cursor
 
