@@ -369,11 +369,7 @@ Public Class frmViewDataSetChanges
 
     End Function
 
-    ''' <summary>
-    ''' ID is converted to Short, so a non-numeric ID or one outside the Short range throws, and the
-    ''' fill stops.
-    ''' </summary>
-    Private Sub PopulateGridRow(ByVal ID As Short, ByVal Name As String, ByVal Value As String, ByVal Change As String)
+    Private Sub PopulateGridRow(ByVal ID As String, ByVal Name As String, ByVal Value As String, ByVal Change As String)
 
 
         Dim NewValues(3) As String
