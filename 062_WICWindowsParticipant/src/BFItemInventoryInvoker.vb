@@ -154,7 +154,7 @@ Public Class BFItemInventoryInvoker
 
                Dim reportParams As New List(Of WIC.Reporting.ReportParameter)
                reportParams.Add(New WIC.Reporting.ReportParameter("RPTHEADING", WIC.LocalCache.BusinessRules.GetReportHeading))
-               reportParams.Add(New WIC.Reporting.ReportParameter("RPTNAME", "Breastfeeding Item Inventory Report - Detail"))
+               reportParams.Add(New WIC.Reporting.ReportParameter("RPTNAME", If(fBreastfeedingInvReportDialog.CtlReportType1.radDetail.Checked, "Breastfeeding Item Inventory Report - Detail", "Breastfeeding Item Inventory Report - Summary")))
                reportParams.Add(New WIC.Reporting.ReportParameter("FromDate", fBreastfeedingInvReportDialog.uccFromDate.Value))
                reportParams.Add(New WIC.Reporting.ReportParameter("ToDate", fBreastfeedingInvReportDialog.uccToDate.Value))
                reportParams.Add(New WIC.Reporting.ReportParameter("USERNAME", UserId))
