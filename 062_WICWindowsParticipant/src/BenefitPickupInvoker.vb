@@ -454,7 +454,7 @@ Public Class BenefitPickupInvoker
                     ' strHouseholdsProcessed holds the ids already labelled, each followed by "|",
                     ' so each household gets only one label however many of its participants are
                     ' listed.
-                    If strHouseholdsProcessed.IndexOf(objCheckPickup.HouseholdId) = -1 Then
+                    If strHouseholdsProcessed.IndexOf("|" & objCheckPickup.HouseholdId & "|") = -1 Then
                         ' we haven't done this household yet, so ...
                         ' add the delimited HouseholdId to the processed list
                         strHouseholdsProcessed = strHouseholdsProcessed & objCheckPickup.HouseholdId & "|"
