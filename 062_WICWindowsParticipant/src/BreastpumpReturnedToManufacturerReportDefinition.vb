@@ -16,7 +16,7 @@ Public Class BreastpumpReturnedToManufacturerReportDefinition
     Public Sub New(ByVal breastpumpReturnedToManufacturerListItems As WIC.Breastfeeding.BreastpumpReturnedToManufacturerListItems, _
                    ByVal reportParameters() As WIC.Reporting.IReportParameter)
 
-        Me.Name = "Breastpump Issuance Report"
+        Me.Name = "Breastpump Returned To Manufacturer Report"
         Me.ReportPath = ReportName
         Me.Parameters = reportParameters
         Me.Data = breastpumpReturnedToManufacturerListItems
