@@ -174,6 +174,7 @@ Public Class ContextMenu
             ' Unlocking is limited to the staff member's current agency.
             .AgencyId = location.AgencyId
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 #End Region
@@ -212,6 +213,7 @@ Public Class ContextMenu
             If clinicStatus = WIC.Common.Utilities.LocalDBConnectionStatus.Success AndAlso dbHelper.DatabaseConnection.State = ConnectionState.Open Then
                 IsSystemAvailable_1 = True
             End If
+            If Not dbHelper Is Nothing AndAlso Not dbHelper.DatabaseConnection Is Nothing Then dbHelper.DatabaseConnection.Close()
 
 
             form.ServiceSiteID = ApplicationManager.CurrentStaffMember.Location.ClinicId
@@ -266,7 +268,7 @@ Public Class ContextMenu
                             appSettings.IsOnLine = True
                         Case WIC.Common.ClinicStatusWithLocks.CheckedOut
                             'The current state MIMETO Server: online / state MIMETO Server: checked-out.
-                            Dim theLocation As Location = authManager.Locations.GetLocation(location.AgencyId, location.ClinicId)
+                            Dim theLocation As Location = authManager.Locations.GetLocation(location.AgencyId, form.ServiceSiteID)
                             appSettings.IsOnLine = True
                             ' This is an application-wide flag, set before any message is shown.
                             ' It stays set even when displayMessage is False.
@@ -337,6 +339,7 @@ Public Class ContextMenu
 
         Finally
             appManager = Nothing
+            form.Dispose()
             form = Nothing
             importClinicClassificationWS = Nothing
             authManager = Nothing
@@ -364,6 +367,7 @@ Public Class ContextMenu
             brokenRules.Add(ex)
 
         Finally
+            form.Dispose()
             form = Nothing
             manager = Nothing
 
@@ -505,6 +509,7 @@ Public Class ContextMenu
             brokenRules.Add(ex)
 
         Finally
+            changePasswordForm.Dispose()
             changePasswordForm = Nothing
             location = Nothing
         End Try
