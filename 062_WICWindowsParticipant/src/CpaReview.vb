@@ -85,7 +85,7 @@ Public Class CpaReview
             ' and no first-birthday alert is raised.
             If mParticipant.BloodworkItems IsNot Nothing AndAlso mParticipant.Certification IsNot Nothing Then
                 If mParticipant.BloodworkItems.Count > 0 Then
-                    mParticipant.BloodworkItems.Sort("ResultDate", SortDirection.Ascending)
+                    mParticipant.BloodworkItems.Sort("ResultDate", SortDirection.Descending)
 
                     ' Get the most recent result
                     Dim mostRecentBloodWork As Bloodwork = mParticipant.BloodworkItems(0)
@@ -153,7 +153,7 @@ Public Class CpaReview
                                         RiskyMethodCount = RiskyMethodCount + 1
 
                                         If Not isRriskyContactMethodUsed Then
-                                            isRriskyContactMethodUsed = (DateDiff(DateInterval.Day, Me.mParticipant.EducationContacts(0).ContactDate, Today) < 30)
+                                            isRriskyContactMethodUsed = (DateDiff(DateInterval.Day, educationContact.ContactDate, Today) < 30)
                                         End If
                                     End If
                                 End If
@@ -190,9 +190,9 @@ Public Class CpaReview
             filters.Add(New Filter("StartDate", OperatorType.LessThan, certStartDate), ComparerType.And)
             certs = mParticipant.Certifications.Search(filters)
 
-            If certs.Count > 1 Then
-                mParticipant.Certifications.Sort("CertificationId", SortDirection.Descending)
-                If mParticipant.Certifications(0).HasVocDocument Then
+            If certs.Count > 0 Then
+                certs.Sort("CertificationId", SortDirection.Descending)
+                If certs(0).HasVocDocument Then
                     previousCertWasValidated = True
                 End If
             End If
@@ -210,7 +210,7 @@ Public Class CpaReview
             isValidated = False
         End If
 
-        mParticipant.IncomeContacts.Sort("ScreenDate", SortDirection.Ascending)
+        mParticipant.IncomeContacts.Sort("ScreenDate", SortDirection.Descending)
 
         If isValidated Then
             If mParticipant.IncomeContacts.Count > 0 Then
@@ -315,7 +315,7 @@ Public Class CpaReview
 
         If mParticipant.FoodPrescriptions IsNot Nothing Then
             If mParticipant.FoodPrescriptions.Count > 0 Then
-                mParticipant.FoodPrescriptions.Sort("PrescriptionDate", SortDirection.Ascending)
+                mParticipant.FoodPrescriptions.Sort("PrescriptionDate", SortDirection.Descending)
                 If mParticipant.Member.WicStatusCode <> Wic.Common.Enums.WicStatusCode.Infant Then
                     If mParticipant.Certification IsNot Nothing Then
                         If mParticipant.FoodPrescriptions(0).PrescriptionDate >= mParticipant.Certification.StartDate Then
@@ -346,7 +346,7 @@ Public Class CpaReview
             needsPrescription = True
         End If
 
-        If mParticipant.Member.WicStatusCode = Wic.Common.Enums.WicStatusCode.Infant AndAlso mParticipant.Child.AmountBreastfeedingCode <> "1" Then
+        If mParticipant.Member.WicStatusCode = Wic.Common.Enums.WicStatusCode.Infant AndAlso (mParticipant.Child Is Nothing OrElse mParticipant.Child.AmountBreastfeedingCode <> "1") Then
             If hasPrescription = 0 OrElse needsPrescription Then
                 CreateAlert(MESSAGE_FOR_VALID_FOOD_PRESCRIPTION)
             End If
@@ -360,7 +360,7 @@ Public Class CpaReview
 
     Private Sub RequiresValidSpecialFormulaPrescription()
 
-        If mParticipant.FoodPrescriptions.Count > 0 AndAlso mParticipant.Certification IsNot Nothing Then
+        If mParticipant.FoodPrescriptions IsNot Nothing AndAlso mParticipant.FoodPrescriptions.Count > 0 AndAlso mParticipant.Certification IsNot Nothing Then
             If mParticipant.FoodPrescriptions.Count = 1 Then
                 ' A single prescription is checked only when dated between the certification start
                 ' and today; future-dated prescriptions are ignored.
@@ -389,7 +389,7 @@ Public Class CpaReview
     End Sub
 
     Private Sub RequiresNewFoodPrescription()
-        If mParticipant.FoodPrescriptions.Count > 0 AndAlso mParticipant.Certification IsNot Nothing Then
+        If mParticipant.FoodPrescriptions IsNot Nothing AndAlso mParticipant.FoodPrescriptions.Count > 0 AndAlso mParticipant.Certification IsNot Nothing Then
             Dim pkgImplDt As Date = BusinessRules.GetFoodPackageImplementationDate()
             ' Before the configured implementation date no new-food-package alert is ever raised.
             If pkgImplDt <= Today.Date Then
@@ -508,7 +508,7 @@ Public Class CpaReview
     Private Sub DetermineIfBloodworkIsDelayed()
         If mParticipant.Certification IsNot Nothing AndAlso mParticipant.BloodworkItems IsNot Nothing Then
             If mParticipant.BloodworkItems.Count > 0 Then
-                mParticipant.BloodworkItems.Sort("ResultDate", SortDirection.Ascending)
+                mParticipant.BloodworkItems.Sort("ResultDate", SortDirection.Descending)
 
                 ' Get the most recent result
                 Dim mostRecentBloodWork As Bloodwork = mParticipant.BloodworkItems(0)
