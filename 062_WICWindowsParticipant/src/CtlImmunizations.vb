@@ -307,11 +307,21 @@ Public Class CtlImmunizations
                         If entry.Key = selectedSeriesID Then
                             Dim doses As New ImmunizationDoseItems
                             doses = CType(entry.Value, ImmunizationDoseItems)
-                            ' Grid columns start at 1 for doses, so column N maps to item N-1
-                            ' of the series' dose list. That dose is then located in the
+                            ' Grid columns start at 1 for doses, so column N maps to the Nth
+                            ' dose with a received date in the series' dose list. That dose is
+                            ' then located in the
                             ' participant's full list, because edit and delete work by index
                             ' into mImmunizationDoseItems.
-                            mSelectedIndex = mImmunizationDoseItems.IndexOf(doses.Item(mDataGridCell.ColumnNumber - 1))
+                            Dim datedCount As Integer = 0
+                            For Each dose As ImmunizationDoseItem In doses
+                                If dose.ReceivedDate <> Nothing Then
+                                    datedCount += 1
+                                    If datedCount = mDataGridCell.ColumnNumber Then
+                                        mSelectedIndex = mImmunizationDoseItems.IndexOf(dose)
+                                        Exit For
+                                    End If
+                                End If
+                            Next
                             For Each c As System.Windows.Forms.Control In Me.ParentForm.Controls
                                 If TypeOf c Is StatusBar Then
                                     Dim rm As WIC.Common.ResourceManager = New WIC.Common.ResourceManager
@@ -602,6 +612,7 @@ Public Class CtlImmunizations
         Catch ex As Exception
             CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
         Finally
+            frmApptToSchdule.Dispose()
             Me.Cursor = Cursors.Default
         End Try
 
