@@ -98,6 +98,11 @@ Public Class frmMothersWicCategoryChange
 
             HandleException(ex, Me.Text)
 
+        Finally
+
+            Me.UseWaitCursor = False
+            Me.Cursor = Cursors.Default
+
         End Try
 
     End Sub
@@ -204,7 +209,10 @@ Public Class frmMothersWicCategoryChange
         For Each infant As PostPartumInfant In mParticipant.PostPartumInfants
 
             For Each dr As DataGridViewRow In dgvInfants.Rows
-                If dr.Cells(1).Value = infant.StateWicId Then
+                If dr.Cells(1).Value = infant.StateWicId AndAlso _
+                (infant.StateWicId <> "" OrElse _
+                 (DirectCast(dr.DataBoundItem, PostPartumInfant).PostPartumId = infant.PostPartumId AndAlso _
+                  DirectCast(dr.DataBoundItem, PostPartumInfant).InfantNumber = infant.InfantNumber)) Then
                     If mParticipant.Member.WicStatusCode = WicStatusCode.BreastFeeding Then
                         infant.HasEverBeenBreastfed = "Y"
                         infant.IsCurrentlyBreastfed = True
