@@ -80,6 +80,7 @@ Public Class InterviewAgencyQuestionWizard
                 ' This is read in Finally, so the flag is kept even when ShowDialog throws.
                 mPreviousSelected = .PreviousSelected
                 Cursor = Cursors.Default
+                .Dispose()
             End Try
         End With
     End Function
