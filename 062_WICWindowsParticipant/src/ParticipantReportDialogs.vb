@@ -47,9 +47,8 @@ Public MustInherit Class ParticipantReportDialogs
                 'the calling code passes the Service Site Agency concatenated, 
                 'take the right portion, the ServiceSiteID
                 If Not String.IsNullOrEmpty(serviceSiteIDs) AndAlso serviceSiteIDs.Contains(",") Then
-                    ' Right keeps as many characters from the end as the comma's index, so
-                    ' "12,34" gives IndexOf 2 and returns "34".
-                    serviceSiteIDs = Microsoft.VisualBasic.Right(serviceSiteIDs, serviceSiteIDs.IndexOf(","))
+                    ' Everything after the first comma is kept, so "12,34" returns "34".
+                    serviceSiteIDs = serviceSiteIDs.Substring(serviceSiteIDs.IndexOf(",") + 1)
                 End If
                 Dim rptData As ReportData = New ReportData()
 
