@@ -61,6 +61,7 @@ Public Class ProgramsTreeView
 		ClearPrograms()
 
 		'Set root node
+		Nodes.Clear()
 		mRootNode = New ProgramsRootNode()
 		Nodes.Add(mRootNode)
 
