@@ -50,8 +50,8 @@ Public Class frmCardDiagnostics
         dsEBTHouseholdAccount = New dsEBTHouseholdAccount
         Try
             Dim isAlternate As Boolean = False
-            ' A whitespace-only alternate ID counts as no alternate here. GetCardHistory tests
-            ' Length without Trim, so there the same ID counts as an alternate.
+            ' A whitespace-only alternate ID counts as no alternate here. GetCardHistory also
+            ' tests Length after Trim, so there the same ID counts as no alternate too.
             If mParticipant.Household.EbtAlternateCardholderID.Trim().Length > 0 Then
                 isAlternate = True
             End If
@@ -181,10 +181,10 @@ Public Class frmCardDiagnostics
             Dim primaryCardNumber As String = objHouholdAcct.GetPrimaryCardNumber()
             GetCardHistory()
             ' The last history row is taken as the current card.
-            If Not mCardHistory.CardHistoryDataset.CardHistory.LastOrDefault.IsCardNumberNull Then
+            If mCardHistory.CardHistoryDataset.CardHistory.LastOrDefault IsNot Nothing AndAlso Not mCardHistory.CardHistoryDataset.CardHistory.LastOrDefault.IsCardNumberNull Then
                 lblCardNumber.Text = mCardHistory.CardHistoryDataset.CardHistory.LastOrDefault.CardNumber
             End If
-            If Not mCardHistory.CardHistoryDataset.CardHistory.LastOrDefault.IsCardStatusNull Then
+            If mCardHistory.CardHistoryDataset.CardHistory.LastOrDefault IsNot Nothing AndAlso Not mCardHistory.CardHistoryDataset.CardHistory.LastOrDefault.IsCardStatusNull Then
                 ' Only the exact text "Activated" shows as Active. Any other status is shown as
                 ' Inactive, with the raw status as the reason.
                 If mCardHistory.CardHistoryDataset.CardHistory.LastOrDefault.CardStatus = "Activated" Then
@@ -213,7 +213,7 @@ Public Class frmCardDiagnostics
         Dim translator As New DataSetTranslator
         mCardHistory = New EBTCardHistory(New dsEBTCardHistory, mParticipant.Household.HouseholdId.ToString())
 
-        Dim xml As String = ServiceInstance.ParticipantServices.GetEBTCardHistory(mCardHistory.UserID, Environment.MachineName, mParticipant.Household.HouseholdId, (mParticipant.Household.EbtAlternateCardholderID.Length > 0), mClinicID, mAgencyID)
+        Dim xml As String = ServiceInstance.ParticipantServices.GetEBTCardHistory(mCardHistory.UserID, Environment.MachineName, mParticipant.Household.HouseholdId, (mParticipant.Household.EbtAlternateCardholderID.Trim().Length > 0), mClinicID, mAgencyID)
         translator.CheckForException(xml)
 
         Dim objXML As New System.IO.StringReader(xml)
