@@ -226,7 +226,7 @@ Partial Public Class frmGenerateReports
             If lstReportSelection.SelectedItems(0).Index = 8 Then
                 pickupItems = ServiceAgents.Instance.ParticipantServicesAgent.GetCheckPickupListItems(aryClinics, e.StartDate, e.EndDate, mAgencyID)
                 ' An empty result leaves ResultCollectionCount as the dialog set it.
-                If Not (pickupItems Is Nothing) And pickupItems.Count > 0 Then
+                If Not (pickupItems Is Nothing) AndAlso pickupItems.Count > 0 Then
                     e.ResultCollectionCount = pickupItems.Count
                 End If
             End If
@@ -243,6 +243,7 @@ Partial Public Class frmGenerateReports
 
         Rptdlg.ReportType = AppointmentReportTypeEnum.UpcomingHighRiskAppointmentsReport
         Rptdlg.ShowDialog()
+        Rptdlg.Dispose()
     End Sub
 
     Private Sub CallKeptVsMissedAppointment()
@@ -250,6 +251,7 @@ Partial Public Class frmGenerateReports
 
         Rptdlg.ReportType = AppointmentReportTypeEnum.KeptVsMissedAppointmentReport
         Rptdlg.ShowDialog()
+        Rptdlg.Dispose()
     End Sub
 
     Private Sub CallUpcomingAppointments()
@@ -257,6 +259,7 @@ Partial Public Class frmGenerateReports
 
         Rptdlg.ReportType = AppointmentReportTypeEnum.UpcomingAppointmentsReport
         Rptdlg.ShowDialog()
+        Rptdlg.Dispose()
     End Sub
 
     ''' <summary>
@@ -337,9 +340,9 @@ Partial Public Class frmGenerateReports
             ReportSettings = Nothing
             ReportParams = Nothing
             returnItems = Nothing
+            ReportDialog.Dispose()
         End Try
 
-        ReportDialog.Dispose()
     End Sub
 
     ''' <summary>
@@ -402,6 +405,7 @@ Partial Public Class frmGenerateReports
         Finally
             repParam = Nothing
             items = Nothing
+            ReportDialog.Dispose()
         End Try
 
     End Sub
@@ -863,6 +867,7 @@ Partial Public Class frmGenerateReports
             ReportSettings = Nothing
             repParam = Nothing
             returnItems = Nothing
+            ReportDialog.Dispose()
         End Try
     End Sub
 
@@ -1338,7 +1343,7 @@ Partial Public Class frmGenerateReports
 
             ' Rows are copied into the typed DataSet field by field. Only the listed columns
             ' reach the report file; any other column in the service result is dropped.
-            If (Not (dsOneTo1Rpt Is Nothing)) And dsOneTo1Rpt.Tables(0).Rows.Count > 0 Then
+            If (Not (dsOneTo1Rpt Is Nothing)) AndAlso dsOneTo1Rpt.Tables(0).Rows.Count > 0 Then
 
 
                 For Each row As DataRow In dsOneTo1Rpt.Tables(0).Rows
@@ -1395,6 +1400,7 @@ Partial Public Class frmGenerateReports
                 WIC.Windows.Reporting.ReportManager.SendReportToViewer(dssOneTo1Rpt, ReportParams, ReportPath, PrinterType.Report, "One to One Reconciliation Report - Direct Distribution", 1, PaperOrientation.Portrait, False)
             End If
         End If
+        ReportDialog.Dispose()
 
     End Sub
 
