@@ -175,6 +175,15 @@ Public Class SummaryStatisticsBreastfeedingDefinition
             Me.SubReportDefinitions.Add(FormulaIntroAssignSTRpts)
             Me.SubReportDefinitions.Add(BFStopReasonStateRpt)
             Me.SubReportDefinitions.Add(FormulaIntroStateRpt)
+            Me.SubReportDefinitions.Add(BFEverAssignClinicrpt)
+            Me.SubReportDefinitions.Add(StillBFAssignSTRpt)
+            Me.SubReportDefinitions.Add(BFStopReasonAssignSTRpt)
+            Me.SubReportDefinitions.Add(BFEverAssignSTRpt)
+            Me.SubReportDefinitions.Add(StillBFAssignClinicrpt)
+            Me.SubReportDefinitions.Add(BFStopReasonAssignSTRpts)
+            Me.SubReportDefinitions.Add(BFEverStateRpt)
+            Me.SubReportDefinitions.Add(StillBFStateRpt)
+            Me.SubReportDefinitions.Add(BFStopStateRpt)
 
         Catch ex As Exception
             Throw ex
