@@ -115,7 +115,11 @@ Public Class ctlCertificationHistory
             oImageList.Images.Add(CType(oResourceManager.GetImage(ResourceManager.ImageResourceLocatorTypeEnum.Certification), System.Drawing.Image))
             ' Images are added in ImageIndex order: the folder at 0, the plus at 1, the recurrency
             ' image at 2 and the certification image at 3.
+            Dim oPreviousImageList As ImageList = tvCertificationHistory.ImageList
             tvCertificationHistory.ImageList = oImageList
+            If oPreviousImageList IsNot Nothing AndAlso oPreviousImageList IsNot oImageList Then
+                oPreviousImageList.Dispose()
+            End If
 
             'parent node 
             nParentTreeNode = tvCertificationHistory.Nodes.Add(ParentNodeHeader)
