@@ -87,9 +87,9 @@ Partial Public Class ctlDemographics
 
             If Not mParticipant.Member Is Nothing Then
                 ' The begin date shows only while now falls inside the waiting-list range.
-                ' Date.Now carries the time of day, so an end date held at midnight no longer
-                ' matches once its own day has started.
-                If Date.Now >= mParticipant.Member.WaitListBeginDate And Date.Now <= mParticipant.Member.WaitListEndDate Then
+                ' The end is compared against today's date without the time of day, so an end
+                ' date held at midnight still matches for the whole of its own day.
+                If Date.Now >= mParticipant.Member.WaitListBeginDate And Date.Today <= mParticipant.Member.WaitListEndDate Then
                     lblWaitingListBeginDateVal.Text = Format(mParticipant.Member.WaitListBeginDate, "MM/dd/yyyy")
                 Else
                     lblWaitingListBeginDateVal.Text = NotApplicable
