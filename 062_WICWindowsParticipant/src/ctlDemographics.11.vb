@@ -441,8 +441,8 @@ Partial Public Class ctlDemographics
     ''' Has no Handles clause. A value of "0", or the member's current clinic, does nothing.
     ''' </summary>
     Private Sub cboClinicAssigned_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
-        Cursor = Cursors.WaitCursor
         If cboClinicAssigned.SelectedIndex > -1 Then
+            Cursor = Cursors.WaitCursor
             Dim rm As New WIC.Common.ResourceManager
             Try
                 'Verify that the selected clinic is different from the assigned clinic
@@ -505,6 +505,7 @@ Partial Public Class ctlDemographics
         Catch ex As Exception
             CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         Finally
+            frmAddressHistory.Dispose()
             frmAddressHistory = Nothing
             Cursor = Cursors.Default
         End Try
@@ -523,6 +524,7 @@ Partial Public Class ctlDemographics
         Catch ex As Exception
             CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         Finally
+            frmRepresentativeHistory.Dispose()
             frmRepresentativeHistory = Nothing
             Cursor = Cursors.Default
         End Try
