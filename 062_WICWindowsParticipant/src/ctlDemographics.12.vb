@@ -134,6 +134,7 @@ Partial Public Class ctlDemographics
         Catch ex As Exception
             CType(Me.ParentForm, Form).HandleException(ex, Me.ParentForm.Text)
         Finally
+            frmCopyDemographics.Dispose()
             frmCopyDemographics = Nothing
             Me.Cursor = Cursors.Default
         End Try
@@ -173,6 +174,7 @@ Partial Public Class ctlDemographics
         Catch ex As Exception
             CType(Me.ParentForm, Form).HandleException(ex, Me.ParentForm.Text)
         Finally
+            frmSelectRaceEthnicity.Dispose()
             frmSelectRaceEthnicity = Nothing
         End Try
     End Sub
@@ -331,6 +333,7 @@ Partial Public Class ctlDemographics
         Catch ex As Exception
             CType(Me.ParentForm, Form).HandleException(ex, Me.ParentForm.Text)
         Finally
+            oincomecalculator.Dispose()
             Me.Cursor = Cursors.Default
         End Try
     End Sub
