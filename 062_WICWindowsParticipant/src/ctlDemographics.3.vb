@@ -298,6 +298,7 @@ Partial Public Class ctlDemographics
         Dim cityCountyList As String
         Dim lastCityCounty As String
         Dim index As Integer
+        Dim pickerItems As New System.Collections.Generic.List(Of CountyCityByZip)
         Dim showPicker As Boolean
         Dim picker As Windows.Common.frmListPicker
 
@@ -357,7 +358,7 @@ Partial Public Class ctlDemographics
                     If countyCityByZips.Count > 1 Then
                         showPicker = True
                         ' The list is sorted before it is built, and the picker's SelectedItem
-                        ' indexes back into this sorted collection.
+                        ' indexes the distinct rows taken from this sorted collection.
                         countyCityByZips.Sort("CityNameCountyName", SortDirection.Ascending)
                         cityCountyList = ""
                         lastCityCounty = ""
@@ -379,6 +380,7 @@ Partial Public Class ctlDemographics
                                 ' removed below. Two rows give "CityA in CountyA county ST|CityB
                                 ' in CountyB county ST".
                                 cityCountyList = cityCountyList + "|" + lastCityCounty
+                                pickerItems.Add(item)
                                 index = index + 1
                             End If
                         Next
@@ -406,9 +408,9 @@ Partial Public Class ctlDemographics
                                 ' focus to the ZIP field.
                                 If picker.SelectedItem >= 0 And picker.SelectedItem < index Then
                                     'Set the county and city combo values, and the state mask
-                                    Me.umeResidenceState.Text = countyCityByZips(picker.SelectedItem).StateCode
-                                    Me.cboResidenceCounty.Text = countyCityByZips(picker.SelectedItem).CountyName
-                                    Me.cboResidenceCity.Text = countyCityByZips(picker.SelectedItem).CityName
+                                    Me.umeResidenceState.Text = pickerItems(picker.SelectedItem).StateCode
+                                    Me.cboResidenceCounty.Text = pickerItems(picker.SelectedItem).CountyName
+                                    Me.cboResidenceCity.Text = pickerItems(picker.SelectedItem).CityName
                                 Else
                                     Me.umeResidenceZip.Focus()
                                 End If
