@@ -462,11 +462,11 @@ Partial Public Class ctlDemographics
                     .SelectedIndex = -1
                 End With
             End If
-            AddHandler cboWICStatus.SelectedIndexChanged, AddressOf cboWICStatus_SelectedIndexChanged
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         Finally
             objWicStatuses = Nothing
+            AddHandler cboWICStatus.SelectedIndexChanged, AddressOf cboWICStatus_SelectedIndexChanged
         End Try
     End Sub
 
