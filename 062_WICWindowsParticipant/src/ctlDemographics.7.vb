@@ -91,6 +91,7 @@ Partial Public Class ctlDemographics
 
     Private Sub SetGender()
 
+        Dim genderLocked As Boolean = False
         Try
             ucboGender.Enabled = True
 
@@ -103,6 +104,7 @@ Partial Public Class ctlDemographics
 
                     ucboGender.Value = "F"
                     ucboGender.Enabled = False
+                    genderLocked = True
                 Else
                     ucboGender.Enabled = True
                 End If
@@ -112,12 +114,12 @@ Partial Public Class ctlDemographics
                 ucboGender.Enabled = False
             ElseIf Not mParticipant.MidCertificationAssessment Is Nothing Then
                 If mParticipant.MidCertificationAssessment.IsValid Then
-                    ucboGender.Enabled = True
+                    ucboGender.Enabled = Not genderLocked
                 Else
                     ucboGender.Enabled = False
                 End If
             Else
-                ucboGender.Enabled = True
+                ucboGender.Enabled = Not genderLocked
             End If
 
             ' This runs last, so in state office and central administrative site modes the
@@ -312,11 +314,11 @@ Partial Public Class ctlDemographics
                     EnableZIP(False, True)
                 End If
 
-                AddHandler cboResidenceCounty.SelectedIndexChanged, AddressOf cboResidenceCounty_SelectedIndexChanged
 
             Catch ex As Exception
                 CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
             Finally
+                AddHandler cboResidenceCounty.SelectedIndexChanged, AddressOf cboResidenceCounty_SelectedIndexChanged
                 advSearchCounties = Nothing
             End Try
 
