@@ -47,8 +47,8 @@ Partial Public Class ctlDemographics
         Try
 
             ' Passed the gauntlet...
-            If cboResidenceCounty.SelectedValue.ToString <> "" And _
-                cboResidenceCity.SelectedValue.ToString <> "" And _
+            If Convert.ToString(cboResidenceCounty.SelectedValue) <> "" And _
+                Convert.ToString(cboResidenceCity.SelectedValue) <> "" And _
                 Not mUpdatingZIP And _
                 Not mUpdatingCounty Then
 
@@ -152,7 +152,7 @@ Partial Public Class ctlDemographics
                                 ' city.
                                 If zipdialog.SelectedItem >= 0 And zipdialog.SelectedItem < i Then
 
-                                    umeResidenceZip.Text = citycodes(zipdialog.SelectedItem).ZipCode & "0000"
+                                    umeResidenceZip.Text = zipcodes.Split("|"c)(zipdialog.SelectedItem) & "0000"
 
                                 Else
 
