@@ -195,6 +195,7 @@ Partial Public Class ctlDemographics
 
                 Me.ucboLanguage1.Load(DictionaryCategoryEnum.Language, True, False, sLanguage1)
             Catch ex As Exception
+                CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
             Finally
                 If Not sLanguage1 = Nothing Then
                     sLanguage1 = Nothing
