@@ -218,9 +218,13 @@ Public Class ctlDietIntake
             ' A value of -1 means the count was not recorded, and the text box is not filled.
             If mParticipant.DietIntakes(Me.dgContacts.CurrentCell.RowNumber).BreastfeedingTimesPerDay > -1 Then
                 Me.txtBreastFeedTimesDay.Text = mParticipant.DietIntakes(Me.dgContacts.CurrentCell.RowNumber).BreastfeedingTimesPerDay
+            Else
+                Me.txtBreastFeedTimesDay.Text = String.Empty
             End If
             If mParticipant.DietIntakes(Me.dgContacts.CurrentCell.RowNumber).FormulaOzsPerDay > -1 Then
                 Me.txtFormulaOzsDay.Text = mParticipant.DietIntakes(Me.dgContacts.CurrentCell.RowNumber).FormulaOzsPerDay
+            Else
+                Me.txtFormulaOzsDay.Text = String.Empty
             End If
             Me.chkEatNonfoodItems.Checked = mParticipant.DietIntakes(Me.dgContacts.CurrentCell.RowNumber).IsEatingNonFoodItems
             Me.chkSpecialDiet.Checked = mParticipant.DietIntakes(Me.dgContacts.CurrentCell.RowNumber).IsOnASpecialDiet
@@ -251,8 +255,9 @@ Public Class ctlDietIntake
 
     Private Sub btnAddDietIntake_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddDietIntake.Click
         Me.Cursor = Cursors.WaitCursor
+        Dim frmDietIntakeContact As frmDietIntakeContact = Nothing
         Try
-            Dim frmDietIntakeContact As New frmDietIntakeContact
+            frmDietIntakeContact = New frmDietIntakeContact
 
             With frmDietIntakeContact
                 .DietIntake = New DietIntake
@@ -281,10 +286,12 @@ Public Class ctlDietIntake
                     End If
                 End If
             End With
-            frmDietIntakeContact.Dispose()
         Catch oException As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(oException, Me.ParentForm.Text)
         Finally
+            If frmDietIntakeContact IsNot Nothing Then
+                frmDietIntakeContact.Dispose()
+            End If
             Me.Cursor = Cursors.Default
         End Try
     End Sub
@@ -299,8 +306,9 @@ Public Class ctlDietIntake
 
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Me.Cursor = Cursors.WaitCursor
+        Dim frmDietIntakeContact As frmDietIntakeContact = Nothing
         Try
-            Dim frmDietIntakeContact As New frmDietIntakeContact
+            frmDietIntakeContact = New frmDietIntakeContact
             ' The contact passed to the edit dialog is keyed by the participant's State WIC ID and
             ' the selected row's contact date.
             mDietIntakeContact = New DietIntakeContact
@@ -330,10 +338,12 @@ Public Class ctlDietIntake
             Me.dgContacts.Select(0)
             FillDietIntakeResponse()
             Me.dgContacts.Refresh()
-            frmDietIntakeContact.Dispose()
         Catch oException As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(oException, Me.ParentForm.Text)
         Finally
+            If frmDietIntakeContact IsNot Nothing Then
+                frmDietIntakeContact.Dispose()
+            End If
             Me.Cursor = Cursors.Default
         End Try
     End Sub
