@@ -157,7 +157,11 @@ Public Class ctlFIHistory
             ' for the root.
             imageList.Images.Add(oResourceManager.GetImage(64))
             imageList.Images.Add(oResourceManager.GetImage(67))
+            Dim oldImageList As ImageList = tvFIHistory.ImageList
             tvFIHistory.ImageList = imageList
+            If oldImageList IsNot Nothing AndAlso oldImageList IsNot imageList Then
+                oldImageList.Dispose()
+            End If
 
             If Not mFISetHistoryItems Is Nothing Then
 
@@ -205,9 +209,9 @@ Public Class ctlFIHistory
                         For Each FIItem As FIHistoryItem In aFIHistoryItems
 
                             Dim FINode As UltraTreeNode
-                            ' The key is the set ID followed by the check ID as text, for example
-                            ' set 12 and check 345 give "12345".
-                            FINode = New UltraTreeNode(FIItem.FoodInstrumentSetID.ToString + FIItem.FoodInstrumentID.ToString, FIItem.FormattedDescription)
+                            ' The key is the set ID, a "|" and the check ID as text, for example
+                            ' set 12 and check 345 give "12|345".
+                            FINode = New UltraTreeNode(FIItem.FoodInstrumentSetID.ToString + "|" + FIItem.FoodInstrumentID.ToString, FIItem.FormattedDescription)
                             FINode.LeftImages.Add(0)
                             FINode.Tag = FIItem
                             If BusinessRules.GetEmphasizeMarkedLostStolenShecks() Then
@@ -223,7 +227,7 @@ Public Class ctlFIHistory
                             node.Nodes.Add(FINode)
 
                             'Placeholder node
-                            FINode.Nodes.Add(FIItem.FoodInstrumentSetID.ToString + FIItem.FoodInstrumentID.ToString + "PH", "Place Holder")
+                            FINode.Nodes.Add(FIItem.FoodInstrumentSetID.ToString + "|" + FIItem.FoodInstrumentID.ToString + "PH", "Place Holder")
                         Next
 
                     End If
@@ -577,6 +581,9 @@ Public Class ctlFIHistory
                     ElseIf Mid(oSelectedNode.Text, 1, 6) = "Voided" Then
                         mSelectedFISetHistoryItem = oSelectedNode.Parent.Parent.Parent.Tag
                         mSelectedFIHistoryItem = oSelectedNode.Parent.Parent.Tag
+                    Else
+                        mSelectedFISetHistoryItem = Nothing
+                        mSelectedFIHistoryItem = Nothing
                     End If
 
                     If Not mSelectedFIHistoryItem Is Nothing Then
@@ -701,7 +708,7 @@ Public Class ctlFIHistory
 
             If Not batchIssueDetail Is Nothing Then
 
-                Dim frmBatchIssueReceiptConfirmation As frmBatchIssueReceiptConfirmation = New frmBatchIssueReceiptConfirmation()
+                Using frmBatchIssueReceiptConfirmation As frmBatchIssueReceiptConfirmation = New frmBatchIssueReceiptConfirmation()
 
                 frmBatchIssueReceiptConfirmation.StateWicId = mSelectedFISetHistoryItem.StateWicID
                 frmBatchIssueReceiptConfirmation.FoodInstrumentSetID = mSelectedFISetHistoryItem.FoodInstrumentSetID
@@ -723,7 +730,7 @@ Public Class ctlFIHistory
                     tvFIHistory.Refresh()
                 End If
 
-                frmBatchIssueReceiptConfirmation.Dispose()
+                End Using
 
             End If
 
