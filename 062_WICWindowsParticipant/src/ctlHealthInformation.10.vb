@@ -318,7 +318,9 @@ Partial Public Class ctlHealthInformation
                     Me.cboBreastfeedamount.SelectedValue = mParticipant.Child.AmountBreastfeedingCode.Trim
                 End If
 
-                Me.uccBreastfeedEndDate.Value = CDate(Format(mParticipant.Child.BreastfeedingEndDate, "MM/dd/yyyy"))
+                If Format(mParticipant.Child.BreastfeedingEndDate, "MM/dd/yyyy") <> CDate(Nothing) Then
+                    Me.uccBreastfeedEndDate.Value = CDate(Format(mParticipant.Child.BreastfeedingEndDate, "MM/dd/yyyy"))
+                End If
                 Me.uccDateBreastfeedingVerified.Value = CDate(Format(mParticipant.Child.BfVerifiedDate, "MM/dd/yyyy"))
                 If Format(mParticipant.Child.BreastfeedingBeganDate, "MM/dd/yyyy") <> CDate(Nothing) Then
                     Me.uccBreastfeedStartDate.Value = CDate(Format(mParticipant.Child.BreastfeedingBeganDate, "MM/dd/yyyy"))
