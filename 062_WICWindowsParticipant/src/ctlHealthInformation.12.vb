@@ -225,7 +225,7 @@ Partial Public Class ctlHealthInformation
 
                 ' Verify Date Food Package 3 Verified
                 If uccFoodPkg3VerifiedPregnancy.Enabled AndAlso IsDate(uccFoodPkg3VerifiedPregnancy.Value) AndAlso uccFoodPkg3VerifiedPregnancy.Value <> Date.Today Then
-                    mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Hard, "Date Food Package III Verified must be equal to today.", "", "DateVerifiedChild")
+                    mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Hard, "Date Food Package III Verified must be equal to today.", "", "DateVerifiedPregnancy")
                 End If
 
             End If
@@ -319,7 +319,7 @@ Partial Public Class ctlHealthInformation
                             If (Not Me.mParticipant.Pregnancy Is Nothing) Then
                                 ' Verify Household Smoking Pregnancy
                                 If ucboHouseholdSmokingPregnancy.Enabled AndAlso ucboHouseholdSmokingPregnancy.SelectedRow Is Nothing _
-                                        AndAlso False = checkChild Then
+                                        AndAlso True = checkChild Then
                                     mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Hard, mResourceManager.GetString(10041).Replace("{Control Label}", lblHouseholdSmokingPregnancy.Text), "", "HouseholdSmokingPregnancy")
                                 End If
                             End If
@@ -375,7 +375,7 @@ Partial Public Class ctlHealthInformation
                                 ' of that month passes. The bound is built as a "month/1/year"
                                 ' string, so CDate must parse month-first in the current
                                 ' culture.
-                                If IsDate(uccExpectedDeliveryDate.Value) AndAlso _
+                                If IsDate(uccExpectedDeliveryDate.Value) AndAlso IsDate(uccLMPStartDate.Value) AndAlso _
                                         (CDate(ConvertDate(umeDatePrenatalCareBegan.Text)) > CDate(uccExpectedDeliveryDate.Value) _
                                         OrElse CDate(ConvertDate(umeDatePrenatalCareBegan.Text)) < CDate(CDate(uccLMPStartDate.Value).Month & "/1/" & CDate(uccLMPStartDate.Value).Year)) Then
                                     mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Hard, "The Date Prenatal Care Began must be between the participants Last Menstrual Period Start Date and the Expected Delivery Date.", "", "DatePrenatalCareBegan")
