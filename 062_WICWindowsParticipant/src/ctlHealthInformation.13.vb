@@ -323,7 +323,7 @@ Partial Public Class ctlHealthInformation
           "PrePregnancyWeight")
       End If
 
-      If Me.umeNumberOfPregnancies.Text.Trim.Length = 0 AndAlso Me.umeNumberOfWicPregnancies.Enabled Then
+      If Me.umeNumberOfPregnancies.Text.Trim.Length = 0 AndAlso Me.umeNumberOfPregnancies.Enabled Then
          Me.mBrokenRules.Add( _
           DRALENIA.BPDS.Rule.LevelTypeEnum.ErrorLevel, _
           Me.mResourceManager.GetString(10032D).Replace("{Control Label}", Me.lblNumberOfPregnancies.Text), _
