@@ -437,7 +437,7 @@ Partial Public Class ctlHealthInformation
         End If
 
         'Supp Food Package III
-        chkRequiresFoodPkg3.Checked = mParticipant.Member.FoodPackage3VerifiedDate <> DateTime.MinValue
+        chkRequiresFoodPkg3.Checked = Not mParticipant Is Nothing AndAlso mParticipant.Member.FoodPackage3VerifiedDate <> DateTime.MinValue
 
         ' The package counts as required whenever a verified date is stored; MinValue means
         ' none.
