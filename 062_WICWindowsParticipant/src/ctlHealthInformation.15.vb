@@ -352,7 +352,7 @@ Partial Public Class ctlHealthInformation
         End If
 
 
-        If Not IsNumeric(umeWeightAtDelivery.Value) OrElse Not IsNumeric(umeWeightGained.Value) Then
+        If Not IsNumeric(umeWeightAtDelivery.Value) OrElse Not IsNumeric(umeWeightGained.Value) OrElse uccLMPStartDatePostpartum.Value Is System.DBNull.Value Then
             lblBMIValuePP.Text = ""
 
             Return
