@@ -401,8 +401,8 @@ Partial Public Class ctlHealthInformation
                         Dim frmDefault As New Windows.FoodInstruments.DefaultPrescripton(p, Today, Text, False, True)
                         If Not frmDefault.DialogCanceled Then
                             frmDefault.AddToParticipantAndSave()
+                            MsgBox(message, MsgBoxStyle.Information, Text)
                         End If
-                        MsgBox(message, MsgBoxStyle.Information, Text)
                     Catch ex As Exception
                         CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
                     End Try
