@@ -98,7 +98,7 @@ Partial Public Class ctlHealthInformation
                                                         OrElse (WIC.Common.Utilities.ApplicationMode = CType(ApplicationModeType.ClientServer, WIC.Common.Utilities.ApplicationModeType) _
                                                                 AndAlso Me.Mode = ModeEnum.ParticipantFolder)) = False
 
-            ElseIf radEverBreastFedNo.Checked AndAlso radEverBreastFedYes.Enabled _
+            ElseIf radEverBreastFedNo.Checked AndAlso radEverBreastFedNo.Enabled _
                         OrElse radEverBreastFedUnknown.Checked AndAlso radEverBreastFedUnknown.Enabled Then
 
                 ' A No or Unknown answer wipes every breastfeeding value. DBNull empties the
