@@ -83,7 +83,7 @@ Partial Public Class ctlHealthInformation
                         'Need to get the ActualDelivery date First from PP Object and 
                         'Date of Birth from Parent
 
-                        If IsNothing(infantsBornFromThisPregnency) = False AndAlso infantsBornFromThisPregnency.Count = 0 Then
+                        If IsNothing(infantsBornFromThisPregnency) OrElse infantsBornFromThisPregnency.Count = 0 Then
                             ' The mother has no infants recorded, so the link only points from the
                             ' child to the mother.
                             MsgBox(mResourceManager.GetString(10535D), MsgBoxStyle.Information, Text)
@@ -186,7 +186,7 @@ Partial Public Class ctlHealthInformation
                                             ' date part of the value.
                                             uccDateBreastfeedingVerified.Value = CDate(Format(infant.BreastfeedingVerifiedDate, "MM/dd/yyyy"))
 
-                                            uccBreastfeedStartDate.Value = CDate(Format(infant.SupplementalFeedBeganDate, "MM/dd/yyyy"))
+                                            uccBreastfeedStartDate.Value = CDate(Format(infant.BreastfeedingBeganDate, "MM/dd/yyyy"))
                                             uccBreastfeedEndDate.Value = CDate(Format(infant.BreastfeedingEndDate, "MM/dd/yyyy"))
                                             uccDateSupplementalFeedingBegan.Value = CDate(Format(infant.SupplementalFeedBeganDate, "MM/dd/yyyy"))
                                             lstBreastfeedReasonsStopped.SelectedValue = infant.StoppedBreastfeedingReasonCode
@@ -210,6 +210,8 @@ Partial Public Class ctlHealthInformation
         Catch exp As FormVerificationException
             CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(exp, Me.ParentForm.Text)
         Finally
+            mFlagLinkParticipant = False
+            CType(frmLinkedParticipant, Form).Dispose()
             frmLinkedParticipant = Nothing
             Cursor = Cursors.Default
         End Try
