@@ -108,7 +108,9 @@ Partial Public Class ctlHealthInformation
                         Dim rm As New WIC.Common.ResourceManager
                         mBrokenRules.Clear()
                         mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Information, mResourceManager.GetString(10715), "", CStr(chkCurrentlyBFInfantPregnancy.Tag))
+                        RemoveHandler chkCurrentlyBFInfantPregnancy.CheckedChanged, AddressOf chkCurrentlyBFInfantPregnancy_CheckedChanged
                         chkCurrentlyBFInfantPregnancy.Checked = Not (chkCurrentlyBFInfantPregnancy.Checked)
+                        AddHandler chkCurrentlyBFInfantPregnancy.CheckedChanged, AddressOf chkCurrentlyBFInfantPregnancy_CheckedChanged
                         chkCurrentlyBFInfantPregnancy.Focus()
                         ' The rule is thrown and caught at once so it reaches the parent
                         ' form's HandleException like any other verification failure. Exit Sub
@@ -159,7 +161,9 @@ Partial Public Class ctlHealthInformation
                         Dim rm As New WIC.Common.ResourceManager
                         mBrokenRules.Clear()
                         mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Information, mResourceManager.GetString(10715), "", CStr(chkCurrentlyBFChildPregnancy.Tag))
+                        RemoveHandler chkCurrentlyBFChildPregnancy.CheckedChanged, AddressOf chkCurrentlyBFChildPregnancy_CheckedChanged
                         chkCurrentlyBFChildPregnancy.Checked = Not (chkCurrentlyBFChildPregnancy.Checked)
+                        AddHandler chkCurrentlyBFChildPregnancy.CheckedChanged, AddressOf chkCurrentlyBFChildPregnancy_CheckedChanged
                         chkCurrentlyBFChildPregnancy.Focus()
                         Throw New DRALENIA.BPDS.FormVerificationException(mBrokenRules)
                     Catch ex As Exception
