@@ -303,7 +303,7 @@ Partial Public Class ctlHealthInformation
             'save the history of chronic disease. Mother is not pregnant 
             'if pregnant then saving gestational disease. if no longer pregnant, save history of diabetes
             If chkDiabetesMellitusPP.Checked Then
-                mParticipant.Postpartum.DiabetesMellitus = chkDiabetesMellitusPP.Checked
+                mParticipant.Woman.HasHistoryDiabetesMellitus = chkDiabetesMellitusPP.Checked
             End If
         End If
 
