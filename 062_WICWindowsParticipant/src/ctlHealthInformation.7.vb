@@ -209,6 +209,9 @@ Partial Public Class ctlHealthInformation
                                 End If
                             Next
                         End If
+                    Else
+                        mParticipant.ChildBfStoppedReasons = New ChildBfStopReasons
+                        blnBfReasonsModified = True
                     End If
 
                     If blnBfReasonsModified = True Then
@@ -336,7 +339,9 @@ Partial Public Class ctlHealthInformation
             ' diabetes history. When it is disabled, only a checked state is copied, and only
             ' to the pregnancy. A disabled, unchecked box changes nothing.
             mParticipant.Pregnancy.DiabetesMellitus = chkDiabetesMellitusP.Checked
-            mParticipant.Woman.HasHistoryDiabetesMellitus = chkDiabetesMellitusP.Checked
+            If Not mParticipant.Woman Is Nothing Then
+                mParticipant.Woman.HasHistoryDiabetesMellitus = chkDiabetesMellitusP.Checked
+            End If
         ElseIf chkDiabetesMellitusP.Checked Then
             mParticipant.Pregnancy.DiabetesMellitus = chkDiabetesMellitusP.Checked
         End If
