@@ -173,6 +173,8 @@ Partial Public Class ctlHealthInformation
 
                 If displayText.Length = 6 Then
                     umeDatePrenatalCareBegan.Text = displayText.Substring(0, 2) & "/" & displayText.Substring(2)
+                Else
+                    umeDatePrenatalCareBegan.Text = String.Empty
                 End If
 
                 'Load UltraMaskedEdits of Medical History Postpartum
@@ -236,14 +238,14 @@ Partial Public Class ctlHealthInformation
                     ' fallback.
                     If mParticipant.Postpartum.HadLowBirthWeight Then
                         chkLowBirthWeight.Checked = True
-                    ElseIf mParticipant.Woman.HasHistoryLowBirthWeight Then
+                    ElseIf Not mParticipant.Woman Is Nothing AndAlso mParticipant.Woman.HasHistoryLowBirthWeight Then
                         chkLowBirthWeight.Checked = True
                     Else
                         chkLowBirthWeight.Checked = False
                     End If
                     If mParticipant.Postpartum.WasPrematureBirth Then
                         chkPrematureBirth.Checked = True
-                    ElseIf mParticipant.Woman.HasHistoryofPrematureBirth Then
+                    ElseIf Not mParticipant.Woman Is Nothing AndAlso mParticipant.Woman.HasHistoryofPrematureBirth Then
                         chkPrematureBirth.Checked = True
                     Else
                         chkPrematureBirth.Checked = False
@@ -258,7 +260,7 @@ Partial Public Class ctlHealthInformation
                     End If
                     If mParticipant.Postpartum.HadNeonatalDeath Then
                         chkFetalOrNeonatalLoss.Checked = True
-                    ElseIf mParticipant.Woman.HasHistoryofNeonatalDeath Then
+                    ElseIf Not mParticipant.Woman Is Nothing AndAlso mParticipant.Woman.HasHistoryofNeonatalDeath Then
                         chkFetalOrNeonatalLoss.Checked = True
                     Else
                         chkFetalOrNeonatalLoss.Checked = False
@@ -269,7 +271,7 @@ Partial Public Class ctlHealthInformation
                     'mParticipant.Postpartum is nothing
                     'get History of PreTerm, LBW and LossOfFetal from mParticipant.Woman 
 
-                    If mParticipant.Woman.HasHistoryLowBirthWeight Then
+                    If Not mParticipant.Woman Is Nothing AndAlso mParticipant.Woman.HasHistoryLowBirthWeight Then
 
                         chkLowBirthWeight.Checked = True
 
@@ -277,7 +279,7 @@ Partial Public Class ctlHealthInformation
                     Else
                         chkLowBirthWeight.Checked = False
                     End If
-                    If mParticipant.Woman.HasHistoryofPrematureBirth Then
+                    If Not mParticipant.Woman Is Nothing AndAlso mParticipant.Woman.HasHistoryofPrematureBirth Then
 
                         chkPrematureBirth.Checked = True
 
@@ -285,7 +287,7 @@ Partial Public Class ctlHealthInformation
                     Else
                         chkPrematureBirth.Checked = False
                     End If
-                    If mParticipant.Woman.HasHistoryofNeonatalDeath Then
+                    If Not mParticipant.Woman Is Nothing AndAlso mParticipant.Woman.HasHistoryofNeonatalDeath Then
 
                         chkFetalOrNeonatalLoss.Checked = True
 
@@ -360,7 +362,7 @@ Partial Public Class ctlHealthInformation
 
 
         ' The box is derived from whether a verified date exists, not stored on its own.
-        chkRequiresFoodPkg3Pregnancy.Checked = Not mParticipant.Member.FoodPackage3VerifiedDate = Nothing
+        chkRequiresFoodPkg3Pregnancy.Checked = Not mParticipant Is Nothing AndAlso Not mParticipant.Member.FoodPackage3VerifiedDate = Nothing
         If chkRequiresFoodPkg3Pregnancy.Checked Then
             uccFoodPkg3VerifiedPregnancy.Value = mParticipant.Member.FoodPackage3VerifiedDate
         Else
