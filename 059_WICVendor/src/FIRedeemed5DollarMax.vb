@@ -129,7 +129,7 @@ Public Class FIRedeemed5DollarMax
             ' If there is no temp table name or no selected month, nothing is inserted. The report
             ' is then built from an empty table.
             If Len(mTempTable) > 0 And SelectedYearMonth <> String.Empty Then
-                SQLString = "INSERT INTO " & mTempTable & vbNewLine
+                SQLString = "INSERT INTO " & DBQualifier & mTempTable & vbNewLine
                 SQLString &= "SELECT" & vbNewLine
                 ' Row type '1' holds a vendor's counts and row type '2' holds a peer-group total.
                 ' The INSERT has no column list, so each SELECT of the UNION ALL must follow the
@@ -339,7 +339,7 @@ Public Class FIRedeemed5DollarMax
 
         Try
             ' Reads the temp table before GetReportData drops it in its Finally block.
-            Dataset1 = DBHelper.ExecuteDataSet("select * from " & mTempTable)
+            Dataset1 = DBHelper.ExecuteDataSet("select * from " & DBQualifier & mTempTable)
 
             Dataset1.Tables(0).TableName = "FIRDMDWITHIN_5MAXALLOWED"
 

@@ -328,7 +328,7 @@ Public Class LargeNumberFIRedeemedOutsideArea
 
             ' Agency 88 is excluded from the output only, not from the threshold total. The cast
             ' makes agency IDs sort numerically within each vendor.
-            ds = DBHelper.ExecuteDataSet("SELECT * FROM " & mTempTableName + " where agencyid<>'88' order by VendorCode,cast(agencyid as int) asc ")
+            ds = DBHelper.ExecuteDataSet("SELECT * FROM " & DBQualifier & mTempTableName + " where agencyid<>'88' order by VendorCode,cast(agencyid as int) asc ")
 
             dttxt = New DataTable()
             dttxt.TableName = "LargeNbrFIRdmdOutsideArea_ttx"

@@ -358,7 +358,7 @@ Public Class LowVarianceVendorSummary
     ''' </summary>
     Private Function GetDataset() As DataSet
         Try
-            Dim ds As DataSet = DBHelper.ExecuteDataSet("SELECT * FROM " & mTempTableName)
+            Dim ds As DataSet = DBHelper.ExecuteDataSet("SELECT * FROM " & DBQualifier & mTempTableName)
             Dim dsResult As New DataSet
             Dim dtInsert As DataTable = New DataTable
             Dim dcInsert As DataColumn

@@ -337,7 +337,7 @@ Public Class Overcharges
         Try
 
             Dim vwSampleData As DataSet
-            vwSampleData = DBHelper.ExecuteDataSet("SELECT * FROM " & mTempTableName)
+            vwSampleData = DBHelper.ExecuteDataSet("SELECT * FROM " & DBQualifier & mTempTableName)
 
             'IMPORTANT:  The column names that are specified in the code that creates the datatable need to 
             'match the names that are in the RDLC report file for the Fields in the DataSource for the

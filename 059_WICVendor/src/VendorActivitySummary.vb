@@ -389,7 +389,7 @@ Public Class VendorActivitySummary
             Dim newRow As DataRow
 
             'Retrieve all the records from the temp table
-            tempDataSet = DBHelper.ExecuteDataSet("select * from " & mTempTable)
+            tempDataSet = DBHelper.ExecuteDataSet("select * from " & DBQualifier & mTempTable)
 
 
             'Table name must be the same name as the report data file to prevent Crystal error at runtime

@@ -408,7 +408,7 @@ Public Class VendorAvgMorePeerGroupAvg
     Private Function GetDataset() As System.Data.DataSet
         Try
             ' The report's row order comes from this ORDER BY, not from the order of the inserts.
-            Dim ds As DataSet = DBHelper.ExecuteDataSet("select * from " & mTempTable & " order by PeerGroup,Vendorid asc")
+            Dim ds As DataSet = DBHelper.ExecuteDataSet("select * from " & DBQualifier & mTempTable & " order by PeerGroup,Vendorid asc")
             ds.Tables(0).TableName = "VENDORAVGMORE10PCTABOVEGRPAVG"
 
             Dim dsReportData As New DataSet

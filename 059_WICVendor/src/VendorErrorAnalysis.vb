@@ -446,7 +446,7 @@ Public Class VendorErrorAnalysis
 
         Try
             ' This reads back everything InsertRecords wrote, with one row per vendor.
-            dsTemp = DBHelper.ExecuteDataSet("SELECT * FROM " & mTempTableName)
+            dsTemp = DBHelper.ExecuteDataSet("SELECT * FROM " & DBQualifier & mTempTableName)
 
             myDataSet = New DataSet
 

@@ -457,7 +457,7 @@ Public Class VendorFIDetail
             Dim drTempRow As DataRow
             Dim drSummaryRow As DataRow
             Dim idx As Integer
-            sSql = "SELECT * FROM " & mTempTableName
+            sSql = "SELECT * FROM " & DBQualifier.Trim() & mTempTableName
             dsReportData = DBHelper.ExecuteDataSet(sSql)
             dsSummaryData = New DataSet
             dtSummaryDataTable = New DataTable
