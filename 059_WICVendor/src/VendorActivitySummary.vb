@@ -188,8 +188,8 @@ Public Class VendorActivitySummary
                 sqlStatement = sqlStatement & "  FROM " & DBQualifier & "FoodInstrument FI " & ControlChars.CrLf
                 ' The LEFT JOIN keeps instruments with no rejection; their RejectionDate is
                 ' NULL, so the rejection CASEs add 0 for them. An instrument with several
-                ' rejection rows appears once per row in every sum.
-                sqlStatement = sqlStatement & "  LEFT OUTER JOIN " & DBQualifier & "FoodInstrumentRejection FIR ON FI.FoodInstrumentID = FIR. FOODINSTRUMENTID" & ControlChars.CrLf
+                ' rejection rows appears once, with its latest rejection date.
+                sqlStatement = sqlStatement & "  LEFT OUTER JOIN (SELECT FOODINSTRUMENTID, MAX(RejectionDate) AS RejectionDate FROM " & DBQualifier & "FoodInstrumentRejection GROUP BY FOODINSTRUMENTID) FIR ON FI.FoodInstrumentID = FIR. FOODINSTRUMENTID" & ControlChars.CrLf
                 sqlStatement = sqlStatement & "  -- , " & DBQualifier & "FoodInstrumentRejection FIR " & ControlChars.CrLf
                 ' The "--" comments out only up to the CrLf, so the PaidDate condition on the
                 ' next line is the real WHERE clause; dropping that CrLf would comment it out
