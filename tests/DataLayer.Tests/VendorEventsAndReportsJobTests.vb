@@ -538,4 +538,17 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("Large stores 4 Milk, 1 gallon 101 3 2 21", String.Join(" ", row("PeerGroup"), row("ItemQUANTITY"), row("FoodItem"), row("VendorID"), row("TotalRedeemed"), row("RedeemedOvrAverage"), row("AVGPrice")))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Vendor Error Analysis: a paid instrument rejected under two reasons is one
+    ''' instrument processed and rejected, its paid amount taken once (059 VendorErrorAnalysis, joined to its rejection rows).</summary>
+    <Fact>
+    Public Sub TheErrorAnalysisTakesAnInstrumentWithTwoRejectionsOnce()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, REJECTED, VENDORID, PEERGROUP) VALUES (94101, 70011, '94100001', '10002', 30, '2025-04-10', 'Y', '101', 2)")
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTREJECTION (FOODINSTRUMENTID, REJECTIONDATE, REJECTIONCODE) VALUES (94101, '2025-04-10', '1'), (94101, '2025-04-10', '2')")
+
+        Dim definition As Object = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendor Error Analysis").Define(#4/1/2025#, #4/30/2025#, {})
+        Dim row As DataRow = CType(definition.Data, DataSet).Tables(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("VENDORID")) = "101")
+        Assert.Equal("30 1 1 1 1", String.Join(" ", CDec(row("DOLLARSPROCESSED")), row("NUMBERPROCESSED"), row("NUMBERREJECTED"), row("NUMBERREJECTED1"), row("NUMBERREJECTED2")))
+    End Sub
+
 End Class
