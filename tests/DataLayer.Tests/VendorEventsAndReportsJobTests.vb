@@ -551,4 +551,17 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("30 1 1 1 1", String.Join(" ", CDec(row("DOLLARSPROCESSED")), row("NUMBERPROCESSED"), row("NUMBERREJECTED"), row("NUMBERREJECTED1"), row("NUMBERREJECTED2")))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Vendor Activity Summary: a vendor's 1900-01-01 placeholder reinstatement date
+    ''' (read back by style 101 as 01/01/1900) is reported as no date.</summary>
+    <Fact>
+    Public Sub TheVendorActivitySummaryReportsAPlaceholderDateAsNone()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("UPDATE VENDOR SET REINSTATEDATE = '1900-01-01' WHERE VENDORID = '102'")
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (94201, 70011, '94200001', '10002', 12, '2025-05-12', '102', 1)")
+
+        Dim definition As Object = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendor Activity Summary").Define(#5/1/2025#, #5/31/2025#, {})
+        Dim row As DataRow = CType(definition.Data, DataSet).Tables(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("VendorID")) = "102")
+        Assert.True(row.IsNull("ReinstatementDate"))
+    End Sub
+
 End Class
