@@ -564,4 +564,17 @@ Public Class VendorEventsAndReportsJobTests
         Assert.True(row.IsNull("ReinstatementDate"))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Vendor Activity Summary: a paid instrument with two rejection rows is paid once
+    ''' in the vendor's month.</summary>
+    <Fact>
+    Public Sub TheVendorActivitySummaryPaysAnInstrumentWithTwoRejectionsOnce()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) VALUES (94301, 70011, '94300001', '10002', 20, '2025-06-12', '102', 1)")
+        central.ExecuteNonQuery("INSERT INTO FOODINSTRUMENTREJECTION (FOODINSTRUMENTID, REJECTIONDATE, REJECTIONCODE) VALUES (94301, '2025-06-10', '1'), (94301, '2025-06-10', '2')")
+
+        Dim definition As Object = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Vendor Activity Summary").Define(#6/1/2025#, #6/30/2025#, {})
+        Dim row As DataRow = CType(definition.Data, DataSet).Tables(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("VendorID")) = "102")
+        Assert.Equal(20D, CDec(row("CurMoDollarsPaid")))
+    End Sub
+
 End Class
