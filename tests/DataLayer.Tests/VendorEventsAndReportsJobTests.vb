@@ -577,4 +577,19 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal(20D, CDec(row("CurMoDollarsPaid")))
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Small Volume Vendors: an outlet with few participants that redeemed 1000 checks in
+    ''' the month is listed with its count (059 SmallVolumeVendors, COUNT_FI).</summary>
+    <Fact>
+    Public Sub ASmallVolumeVendorsThousandChecksAreCounted()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO FOODINSTRUMENT (FOODINSTRUMENTID, FOODINSTRUMENTSETID, SERIALNO, FOODINSTRUMENTTYPE, PAIDAMT, PAIDDATE, VENDORID, PEERGROUP) " &
+            "SELECT 990000 + a.n * 100 + b.n * 10 + c.n, 70011, CAST(99000000 + a.n * 100 + b.n * 10 + c.n AS varchar(8)), '10002', 1, '2025-07-15', '104', 1 FROM " &
+            "(SELECT 0 AS n UNION ALL SELECT 1 UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4 UNION ALL SELECT 5 UNION ALL SELECT 6 UNION ALL SELECT 7 UNION ALL SELECT 8 UNION ALL SELECT 9) a CROSS JOIN " &
+            "(SELECT 0 AS n UNION ALL SELECT 1 UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4 UNION ALL SELECT 5 UNION ALL SELECT 6 UNION ALL SELECT 7 UNION ALL SELECT 8 UNION ALL SELECT 9) b CROSS JOIN " &
+            "(SELECT 0 AS n UNION ALL SELECT 1 UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4 UNION ALL SELECT 5 UNION ALL SELECT 6 UNION ALL SELECT 7 UNION ALL SELECT 8 UNION ALL SELECT 9) c")
+
+        Dim definition As Object = WIC.Windows.Vendor.frmVendorReports.ListedReports.Single(Function(listed) listed.Name = "Small Volume Vendors").Define(#7/1/2025#, #7/31/2025#, {})
+        Dim row As DataRow = CType(definition.Data, DataSet).Tables(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("VENDOR_CODE")) = "104")
+        Assert.Equal("1000", CStr(row("COUNT_FI")))
+    End Sub
+
 End Class
