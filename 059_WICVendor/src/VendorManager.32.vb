@@ -275,7 +275,7 @@ Partial Public Class VendorManager
                 ' months. A vendor with no violations gets the 1900 floor.
                 .Append("        AND VI.OCCURREDDATE 	    >=	   (SELECT ISNULL(DATEADD(Month, -1 * MAX(ISNULL(VC1.SubsequentPeriod, 0)), MAX(V1.OccurredDate)), '01/01/1900')" & ControlChars.NewLine)
                 .Append("											  FROM VIOLATION                V1" & ControlChars.NewLine)
-                .Append("											  JOIN VIOLATIONTYPE            VT1 ON V1.VIOLATIONTYPEID = VT1.VIOLATIONTYPEID" & ControlChars.NewLine)
+                .Append("											  JOIN VIOLATIONTYPE            VT1 ON V1.VIOLATIONTYPEID = VT1.VIOLATIONTYPEID AND V1.CATEGORY = VT1.CATEGORY" & ControlChars.NewLine)
                 .Append("										 LEFT JOIN VIOLATIONCLASSIFICATION  VC1 ON VT1.CLASSIFICATION = VC1.VIOLATIONCLASSIFICATION" & ControlChars.NewLine)
                 .Append("											 WHERE V1.VENDORID = VF.VENDORID" & ControlChars.NewLine)
                 .Append("										   )" & ControlChars.NewLine)
