@@ -81,10 +81,11 @@ Partial Public Class VendorManager
             Dim emailList As New StringBuilder
             For Each recip As EmailRecipient In recips
                 emailList.Append(recip.EmailAddress)
-                emailList.Append(";")
+                emailList.Append(",")
             Next
 
-            Using msg As New MailMessage(FromEmailAddress, emailList.ToString)
+            If recips.Count > 0 Then
+            Using msg As New MailMessage(FromEmailAddress, emailList.ToString.TrimEnd(","c))
             With msg
                 emailList = New StringBuilder
                 .Subject = "Online Price Survey Processed"
@@ -106,6 +107,7 @@ Partial Public Class VendorManager
             Smtp_Server.Send(msg)
             End Using
             End Using
+            End If
 
             SaveOnlinePriceSurveyResponses = True
         Catch ex As Exception
@@ -177,7 +179,7 @@ Partial Public Class VendorManager
             Dim UPCCount As Integer
             Dim sqlItemChk As String = "select count(*) from VendorUpcPrice Where VendorID = '" & sqlInviteeId & "' and PriceListDate = '" & list.PriceListDate.ToShortDateString & "' and convert(bigint,UPCCD) = '[UPC]'"
 
-            Dim sqlItemUpd As String = "Update VendorUpcPrice Set ModifyUserID = 'BATCHUSER', ModifyDtTm = getdate(), VendorPrice = [PRICE] Where VendorID = '" & sqlInviteeId & "' and PriceListDate = '" & list.PriceListDate.ToShortDateString & "' and convert(bigint,UPCCD) = '[UPC]'"
+            Dim sqlItemUpd As String = "Update VendorUpcPrice Set ModifyUserID = 'BATCHUSER', ModifyDtTm = getdate(), VendorPrice = [PRICE], CurrentPrice = 'Y' Where VendorID = '" & sqlInviteeId & "' and PriceListDate = '" & list.PriceListDate.ToShortDateString & "' and convert(bigint,UPCCD) = '[UPC]'"
 
             Dim sqlItemIns As String = "Insert Into VendorUpcPrice (VendorID, PriceListDate, UpcCd, VendorPrice, CurrentPrice, CreateUserID, CreateDtTm, ModifyUserID, ModifyDtTm) Values ( '" & sqlInviteeId & "', '" & list.PriceListDate.ToShortDateString & "', '[UPC]', [PRICE], 'Y', 'BATCHUSER', getdate(), 'BATCHUSER', getdate() )"
 
@@ -207,7 +209,7 @@ Partial Public Class VendorManager
             Dim fdiCount As Integer
             Dim sqlFdiChk As String = "select count(*) from VendorPrice Where VendorID = '" & sqlInviteeId & "' and PriceListDate = '" & list.PriceListDate.ToShortDateString & "' and DistributionItemID = '[FDI]'"
 
-            Dim sqlFdiUpd As String = "Update VendorPrice Set ModifyUserID = 'BATCHUSER', ModifyDtTm = getdate(), VendorPrice = [PRICE] Where VendorID = '" & sqlInviteeId & "' and PriceListDate = '" & list.PriceListDate.ToShortDateString & "' and DistributionItemID = '[FDI]'"
+            Dim sqlFdiUpd As String = "Update VendorPrice Set ModifyUserID = 'BATCHUSER', ModifyDtTm = getdate(), VendorPrice = [PRICE], CurrentPrice = 'Y' Where VendorID = '" & sqlInviteeId & "' and PriceListDate = '" & list.PriceListDate.ToShortDateString & "' and DistributionItemID = '[FDI]'"
 
             'iterate over fdis in reference data
             'create pricing objects with the highest UPC price, or 0 if none listed
@@ -251,10 +253,11 @@ Partial Public Class VendorManager
             Dim emailList As New StringBuilder
             For Each recip As EmailRecipient In recips
                 emailList.Append(recip.EmailAddress)
-                emailList.Append(";")
+                emailList.Append(",")
             Next
 
-            Using msg As New MailMessage(FromEmailAddress, emailList.ToString)
+            If recips.Count > 0 Then
+            Using msg As New MailMessage(FromEmailAddress, emailList.ToString.TrimEnd(","c))
             With msg
                 emailList = New StringBuilder
                 .Subject = "Online Price Survey Processed"
@@ -276,6 +279,7 @@ Partial Public Class VendorManager
             Smtp_Server.Send(msg)
             End Using
             End Using
+            End If
 
             SaveOnlineUPCPriceSurveyResponses = True
         Catch ex As Exception
