@@ -102,6 +102,26 @@ Public Class MonitoringVisitJobTests
         Assert.Equal("1 250", central.ExecuteScalar("SELECT f.OCCURRENCE || ' ' || CAST(f.FINEAMOUNT AS int) FROM VENDORFINEVIOLATIONS f JOIN VIOLATION v ON v.VIOLATIONID = f.VIOLATIONID WHERE v.VENDORID = '361'"))
     End Sub
 
+    ''' <summary>VF2: a saved monitoring visit saved again with its violation's points changed keeps its one event, whose
+    ''' total takes the change.</summary>
+    <Fact>
+    Public Sub AVisitSavedAgainWithAViolationsPointsChangedKeepsItsOneEventWithTheNewTotal()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('362', 'Oak Market', '3')")
+        Dim visit As New MonitoringVisit With {.VendorId = "362", .MonitorResourceID = 1, .VisitDate = Date.Today}
+        visit.Violations.Add(New Violation With {.VendorId = "362", .Category = "Federal", .ViolationTypeCode = "1", .IdentifiedDate = Date.Today, .OccurredDate = Now, .SanctionPoints = 2})
+        Dim saved = New VendorServicesAgent().SaveMonitoringVisitEvent(Date.Today, "Monitoring Visit", "11", visit)
+        Dim again As New MonitoringVisit, violation As New Violation
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(ServiceInstance.VendorServices().GetMonitoringVisit(saved.EventId), again)
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(ServiceInstance.VendorServices().GetViolation(CInt(central.ExecuteScalar("SELECT VIOLATIONID FROM VIOLATION WHERE VENDORID = '362'"))), violation)
+        violation.SanctionPoints = 5
+        again.Violations.Add(violation)
+
+        Call New VendorServicesAgent().SaveMonitoringVisitEvent(Date.Today, "Monitoring Visit", "11", again)
+
+        Assert.Equal("1 5", central.ExecuteScalar("SELECT COUNT(*) || ' ' || MAX(SANCTIONPOINTS) FROM EVENT WHERE VENDORID = '362'"))
+    End Sub
+
     Private Shared Function Find(Of T As Control)(form As Form, name As String) As T
         Return CType(form.Controls.Find(name, True).Single(), T)
     End Function
