@@ -59,6 +59,21 @@ Public Class VendorFolderJobTests
         Assert.Equal("Paul Pharma", profile.VendorOwnerListItems(0).OwnerName1)
     End Sub
 
+    ''' <summary>VF1: an address removed from a vendor's profile, saved as the folder saves it, is no longer the vendor's.</summary>
+    <Fact>
+    Public Sub AnAddressRemovedFromAVendorsProfileIsNoLongerItsAddress()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, STAMPNUMBER, CURRENTSTATUS) VALUES ('307', 'Pine Market', '3007', '3')")
+        central.ExecuteNonQuery("INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode) VALUES (3007, '7 Pine St', 'Springfield', 'ZZ', '12345')")
+        central.ExecuteNonQuery("INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (3007, 'VENDOR', '307', 3007, 'Mail', 'Y')")
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("307"), GetType(VendorInfo)), VendorInfo)
+        info.Vendor.AddressesAndContacts.Addresses(0).Delete()
+
+        Call ServiceInstance.VendorServices().SaveVendorInfo(Utilities.FromObjectToXML(info))
+
+        Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM AddressCrossRef WHERE TableKey = '307'")))
+    End Sub
+
     ''' <summary>The physical address a vendor's profile saves gives the vendor the PhysicalZipCode the rebate invoice reads (Fm3).</summary>
     <Fact>
     Public Sub AVendorsPhysicalAddressSavedInItsProfileIsItsPhysicalZipCode()
