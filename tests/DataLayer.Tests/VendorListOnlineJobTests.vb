@@ -320,6 +320,26 @@ Public Class VendorListOnlineJobTests
         Assert.Contains("2031", ServiceInstance.VendorServices().GetHighRiskFiscalYears())
     End Sub
 
+    ''' <summary>V9: a High Risk Analysis criterion saved as auto-assigned and not included is stored Y and N (as the
+    ''' analysis reads them back).</summary>
+    <Fact>
+    Public Sub AHighRiskAnalysisKeepsItsCriterionsAutoAssignAndIncludeFlags()
+        Dim central = mServices.NewCentralHelper()
+        Dim results As New dsHighRiskAnalysisResults
+        results.AnalysisSummary.AddAnalysisSummaryRow(Date.Today, New Date(2025, 10, 1), New Date(2026, 9, 30), "2032", "N")
+        Dim criterion = New VendorServicesAgent().GetHighRiskCriterias().Cast(Of HighRiskCriteria)().First()
+        Dim detail = results.HighRiskAnalysisResultsDetails.NewHighRiskAnalysisResultsDetailsRow()
+        detail.VendorID = "101" : detail.HighRiskCriteriaID = criterion.HighRiskCriteriaID : detail.Value = 7 : detail.RiskScore = 1
+        detail.AutoAssign = CStr(True) : detail.Include = CStr(False)
+        results.HighRiskAnalysisResultsDetails.Rows.Add(detail)
+        Dim xml As New IO.StringWriter()
+        results.WriteXml(xml, XmlWriteMode.DiffGram)
+
+        ServiceInstance.VendorServices().SaveHighRiskAnalysisResults(xml.ToString())
+
+        Assert.Equal("Y N", central.ExecuteScalar("SELECT d.AutoAssign || ' ' || d.Include FROM HighRiskAnalysisResultsDetails d JOIN HighRiskAnalysisResults r ON r.HighRiskAnalysisResultsID = d.HighRiskAnalysisResultsID WHERE r.FiscalYear = '2032' AND r.VendorID = '101'"))
+    End Sub
+
     ''' <summary>
     ''' V9: a compliance buy participant added in Compliance Participants is saved with a WIC id of its own and listed with
     ''' the household the buy takes; Compliance Buy Benefits' items carry the food item of their purchase size.
