@@ -426,6 +426,18 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("Capital Pharmacy Annual Training, 103 Capital Pharmacy", training.VendorName & " " & training.Description & ", " & priceList.VendorId & " " & priceList.TradeName)
     End Sub
 
+    ''' <summary>Vendor Training History asked for two vendors: the trainings of each in the From and To dates, none of
+    ''' another year.</summary>
+    <Fact>
+    Public Sub TheTrainingHistoryOfTwoVendorsHoldsEachOnesTrainingsInTheDates()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO TRAININGATTENDED (TRAININGID, VENDORID, TRAININGTYPE, DATEATTENDED, ATTENDED, FISCALYEAR) VALUES " &
+            "(96011, '101', '1', '2026-03-02', 'Y', '2026'), (96012, '102', '1', '2026-03-03', 'Y', '2026'), (96013, '101', '1', '2025-03-02', 'Y', '2025')")
+        Dim history As New TrainingHistoryReportListItems
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetTrainingHistory({"101", "102"}, #3/1/2026#, #3/31/2026#), history)
+
+        Assert.Equal("101 102", String.Join(" ", history.Cast(Of TrainingHistoryReportListItem)().Select(Function(i) i.VendorId).OrderBy(Function(id) id)))
+    End Sub
+
     ''' <summary>VendorList > Vendor Reports > Vendor By County and Vendor Ranking by Number of Checks Redeemed: the shipped
     ''' redemptions (REDEMPTIONHISTORY) are read by county for the fiscal year the To date is in (October 2026 on: 2027)
     ''' and by vendor for the month of the From date.</summary>
