@@ -49,8 +49,9 @@ Public Class CheckRdmpAnalysisByPeerGroup
             cmdCheckRdmpAnalysisByPeerGroup.CommandTimeout = 1000
             With daCheckRdmpAnalysisByPeerGroup
                 .SelectCommand = cmdCheckRdmpAnalysisByPeerGroup
-                ' Fill adds rows to the table already in mDs, so calling this again on the same
-                ' instance can add rows again.
+                ' Fill adds rows to the table already in mDs, so it is cleared first and a second
+                ' call on the same instance does not keep the earlier rows.
+                mDs.CheckRdmpAnalysisByPeerGroup.Clear()
                 .Fill(mDs.CheckRdmpAnalysisByPeerGroup)
             End With
             Return mDs
