@@ -287,8 +287,8 @@ Partial Public Class VendorManager
       x.Append("UPDATE P " & vbCrLf)
       x.Append("   SET P.AvgPrice = ISNULL(A.AveragePrice,0), " & vbCrLf)
       x.Append("	     P.Price=ISNULL(A.MaxPrice,0), " & vbCrLf)
-      ' EffectivePriceDate is today's date as a short date string.
-      x.Append("       P.EffectivePriceDate = '" & Now().ToShortDateString() & "'," & vbCrLf)
+      ' EffectivePriceDate is today's date, written as yyyy-MM-ddT00:00:00.
+      x.Append("       P.EffectivePriceDate = '" & Now().ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "'," & vbCrLf)
       x.Append("       P.ModifyUserId='" & Replace(DBHelper.User, "'", "''") & "'," & vbCrLf)
       x.Append("       P.ModifyDTTM = getdate() " & vbCrLf)
       x.Append("  FROM PeerGroupFoodInstTypePrice AS P " & vbCrLf)
@@ -308,7 +308,7 @@ Partial Public Class VendorManager
         conn.Append("UPDATE P " & vbCrLf)
         conn.Append("   SET P.AvgPrice = ISNULL(A.AveragePrice,0), " & vbCrLf)
         conn.Append("	     P.Price=ISNULL(A.MaxPrice,0), " & vbCrLf)
-        conn.Append("       P.EffectivePriceDate = '" & DetermineEffectiveDateOfOver50Prices().ToShortDateString() & "'," & vbCrLf)
+        conn.Append("       P.EffectivePriceDate = '" & DetermineEffectiveDateOfOver50Prices().ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "'," & vbCrLf)
         conn.Append("       P.ModifyUserId='" & Replace(DBHelper.User, "'", "''") & "'," & vbCrLf)
         conn.Append("       P.ModifyDTTM = getdate() " & vbCrLf)
         conn.Append("  FROM PeerGroupFoodInstTypePrice AS P " & vbCrLf)

@@ -332,13 +332,12 @@ Partial Public Class VendorManager
             sbQuery.Append("FI.VOIDREASON = '")
             sbQuery.Append("9")
             sbQuery.Append("', FI.VOIDEDDATE = '")
-            ' The void date and modify stamp are written as short date text in the current
-            ' culture, with no time part.
-            sbQuery.Append(Today.Date.ToShortDateString)
+            ' The void date and modify stamp are written as yyyy-MM-ddT00:00:00, with no time part.
+            sbQuery.Append(Today.Date.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture))
             sbQuery.Append("', FI.MODIFYUSERID = '")
             sbQuery.Append(DBHelper.User)
             sbQuery.Append("', FI.MODIFYDTTM = '")
-            sbQuery.Append(Today.Date.ToShortDateString).Append("'")
+            sbQuery.Append(Today.Date.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture)).Append("'")
             sbQuery.Append(" From FOODINSTRUMENT FI, FOODINSTRUMENTSET FS ")
             sbQuery.Append(" WHERE FS.STATEWICID = '")
             ' Single quotes are doubled so the id stays inside its SQL string literal.
@@ -368,11 +367,11 @@ Partial Public Class VendorManager
             sbQuery.Append("FI.VOIDREASON = '")
             sbQuery.Append("9")
             sbQuery.Append("', FI.VOIDEDDATE = '")
-            sbQuery.Append(Today.Date.ToShortDateString)
+            sbQuery.Append(Today.Date.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture))
             sbQuery.Append("', FI.MODIFYUSERID = '")
             sbQuery.Append(DBHelper.User)
             sbQuery.Append("', FI.MODIFYDTTM = '")
-            sbQuery.Append(Today.Date.ToShortDateString).Append("'")
+            sbQuery.Append(Today.Date.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture)).Append("'")
             sbQuery.Append(" FROM FOODINSTRUMENT FI, FOODINSTRUMENTSET FS ")
             ' Unlike VoidComplianceBuy, instruments whose serial number is listed in
             ' RETURNEDCOMPLIANCEBUYFI are left unvoided.

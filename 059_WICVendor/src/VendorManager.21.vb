@@ -20,9 +20,8 @@ Partial Public Class VendorManager
     Public Function GetTipReportListItems(ByVal startDate As Date, ByVal endDate As Date, ByVal highRiskMethod As String) As TipReportListItems
         Try
             Dim tipReportListItems As New TipReportListItems
-            ' The dates are sent as short date strings in the current culture, so the stored
-            ' procedure must read them in the same day and month order.
-            Dim SQLStatement As String = "EXEC uspTIPReportData '" & startDate.ToShortDateString & "', '" & endDate.ToShortDateString & "'"
+            ' The dates are sent as yyyy-MM-ddT00:00:00, which the server reads the same under any date setting.
+            Dim SQLStatement As String = "EXEC uspTIPReportData '" & startDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "', '" & endDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim retVal As DataSet = DBHelper.ExecuteDataSet(SQLStatement)
             'split out the data in to objects
             For Each row As DataRow In retVal.Tables(0).Rows
@@ -130,7 +129,7 @@ Partial Public Class VendorManager
                     ' Apostrophes in VendorId are doubled so the value stays inside its
                     ' quotes. The year passed is the year of endDate, even when startDate
                     ' falls in an earlier year.
-                    SQLStatement = "EXEC uspGetTipVendorReportData '" & Replace(tipReportListItem.VendorId, "'", "''") & "', '" & endDate.Year.ToString & "', '" & startDate.ToShortDateString & "', '" & endDate.ToShortDateString & "'"
+                    SQLStatement = "EXEC uspGetTipVendorReportData '" & Replace(tipReportListItem.VendorId, "'", "''") & "', '" & endDate.Year.ToString & "', '" & startDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "', '" & endDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "'"
                     Dim tipVendorData As DataSet = DBHelper.ExecuteDataSet(SQLStatement)
                     ' If the procedure returns no table, IsHighRisk keeps the value read from
                     ' HighRiskFromAnalysis above and every HasHighRisk flag stays at its

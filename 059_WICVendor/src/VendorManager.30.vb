@@ -295,9 +295,9 @@ Partial Public Class VendorManager
             ' take in all earlier records.
             If StartDate = Nothing Then StartDate = "1/1/1900"
 
-            ' An unset EndDate is sent as NULL. Both dates are written with ToString, so their
-            ' text follows the current culture's date format.
-            ds = DBHelper.ExecuteDataSet("exec GetVendorCertificationSteps '" & Replace(VendorID, "'", "''") & "', '" & StartDate.ToString & "', " & If(CDate(EndDate.ToString) = Nothing, "NULL", "'" & EndDate.ToString & "'") & ";")
+            ' An unset EndDate is sent as NULL. Both dates are written as yyyy-MM-ddTHH:mm:ss,
+            ' which the server reads the same under any date setting.
+            ds = DBHelper.ExecuteDataSet("exec GetVendorCertificationSteps '" & Replace(VendorID, "'", "''") & "', '" & StartDate.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', " & If(CDate(EndDate.ToString) = Nothing, "NULL", "'" & EndDate.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'") & ";")
 
             Return ds
         Catch ex As Exception
@@ -352,9 +352,9 @@ Partial Public Class VendorManager
 
                 SaveRelationship(ParentID, fa.FollowUpActivityId, IsParentEvent)
 
-                ' DateCompleted is written as the short date text of ActivityDate, so any time
-                ' portion is dropped.
-                DBHelper.ExecuteNonQuery("INSERT INTO CustomFollowupActivities (FOLLOWUPACTIVITYID,StepID,DateCompleted,CREATEUSERID,CREATEDTTM) VALUES (" & fa.FollowUpActivityId & "," & StepID & ",'" & ActivityDate.ToShortDateString & "','" & Replace(DBHelper.User, "'", "''") & "',GETDATE())")
+                ' DateCompleted is written as ActivityDate in yyyy-MM-ddT00:00:00, so any time portion is
+                ' dropped.
+                DBHelper.ExecuteNonQuery("INSERT INTO CustomFollowupActivities (FOLLOWUPACTIVITYID,StepID,DateCompleted,CREATEUSERID,CREATEDTTM) VALUES (" & fa.FollowUpActivityId & "," & StepID & ",'" & ActivityDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(DBHelper.User, "'", "''") & "',GETDATE())")
                 DBHelper.CommitTrans()
                 Return fa
             Catch ex As Exception

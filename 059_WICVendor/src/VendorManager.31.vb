@@ -256,10 +256,9 @@ Partial Public Class VendorManager
             With cmd
                 .CommandType = CommandType.StoredProcedure
 
-                ' ToShortDateString uses the current culture's short date pattern, so the text the
-                ' procedure receives depends on that culture.
-                .Parameters.Add("@pStartDate", SqlDbType.VarChar).Value = StartDate.ToShortDateString
-                .Parameters.Add("@pEndDate", SqlDbType.VarChar).Value = EndDate.ToShortDateString
+                ' The dates are sent as yyyy-MM-ddT00:00:00, which the server reads the same under any date setting.
+                .Parameters.Add("@pStartDate", SqlDbType.VarChar).Value = StartDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture)
+                .Parameters.Add("@pEndDate", SqlDbType.VarChar).Value = EndDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture)
                 ' A Status of "0" is sent as NULL rather than as a status code.
                 .Parameters.Add("@pStatusCode", SqlDbType.Char).Value = IIf(Status = "0", DBNull.Value, Status)
                 ' Vendors = Nothing is a string comparison, which is also true for an empty

@@ -399,9 +399,9 @@ Partial Public Class VendorManager
                                "         VendorID                   AS  [VENDORID]" & vbCrLf & _
                                "FROM     FoodInstrument" & vbCrLf & _
                                "                     -- This is the first day of the month 6 months ago" & vbCrLf & _
-                               "WHERE    PaidDate >= CAST(DATEADD(DAY, (-1 * DAY('" & ToDate.ToShortDateString & "') + 1), DATEADD(MONTH, -6, '" & ToDate.ToShortDateString & "')) AS DATE)" & vbCrLf & _
+                               "WHERE    PaidDate >= CAST(DATEADD(DAY, (-1 * DAY('" & ToDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "') + 1), DATEADD(MONTH, -6, '" & ToDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "')) AS DATE)" & vbCrLf & _
                                "                     -- This is the first day of THIS month (hence, the less than and not less than or equal to)" & vbCrLf & _
-                               "AND      PaidDate <  CAST(DATEADD(DAY, (-1 * DAY('" & ToDate.ToShortDateString & "') + 1),                    '" & ToDate.ToShortDateString & "' ) AS DATE)" & vbCrLf & _
+                               "AND      PaidDate <  CAST(DATEADD(DAY, (-1 * DAY('" & ToDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "') + 1),                    '" & ToDate.ToString("yyyy-MM-dd'T00:00:00'", System.Globalization.CultureInfo.InvariantCulture) & "' ) AS DATE)" & vbCrLf & _
                                "AND      PaidAmt  > 0" & vbCrLf & _
                                "AND      VendorID = '" & If(VendorID, String.Empty).Replace("'", "''") & "'" & vbCrLf & _
                                "GROUP BY VendorID"
