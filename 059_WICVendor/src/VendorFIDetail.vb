@@ -187,7 +187,7 @@ Public Class VendorFIDetail
             lsSQL.Append("PHYSICALSTATECD VARCHAR(2),  ")
             lsSQL.Append("PHYSICALZIPCODE VARCHAR(9),  ")
             lsSQL.Append("FISerialNo VARCHAR(8),  ")
-            lsSQL.Append("DatePaid VARCHAR(10),  ")
+            lsSQL.Append("DatePaid VARCHAR(25),  ")
             lsSQL.Append("PaidAmt VARCHAR(9),  ")
             lsSQL.Append("UseDistrict VARCHAR(1),  ")
             lsSQL.Append("RecType VARCHAR(1))")
