@@ -159,6 +159,21 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT (SELECT COUNT(*) FROM EVENT WHERE VENDORID = '830') + (SELECT COUNT(*) FROM FOLLOWUPACTIVITY WHERE VENDORID = '830') + (SELECT COUNT(*) FROM EVENTRELATIONSHIP WHERE EVENTID = 8301) + (SELECT COUNT(*) FROM InvAudit WHERE VENDORID = '830') + (SELECT COUNT(*) FROM InvAuditEntry WHERE DistributionItemID = 201 AND ShelfCnt = 5) + (SELECT COUNT(*) FROM MONITORINGVISITSCHEDULE WHERE VENDORID = '830') + (SELECT COUNT(*) FROM VENDORIMAGE WHERE VendorId = '830') + (SELECT COUNT(*) FROM VendorInvestigation WHERE VendorID = '830') + (SELECT COUNT(*) FROM VendorInvestigationReferrals WHERE VendorInvestigationID = 8305)")))
     End Sub
 
+    ''' <summary>VF2 Compliance Buy Check List > OK with a check (frmComplianceBuyCheckList), then View: the list read by its
+    ''' follow-up's id holds the check.</summary>
+    <Fact>
+    Public Sub AComplianceBuyCheckListIsReadBackWithItsChecks()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (8311, '831', '2026-12-01', 1)")
+        Dim list As New ComplianceBuyListItem With {.VendorId = "831", .Checks = New ComplianceBuyListChecks}
+        list.Checks.Add(New ComplianceBuyListCheck With {.SerialNumber = "83100001"})
+        Dim request As String = String.Empty, saved As New FollowupActivity, read As New ComplianceBuyListItem
+        Call New Translator().toXML(list, request)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveComplianceBuyList(Date.Today, 8311, True, request), saved)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetComplianceBuyList(saved.FollowUpActivityId), read)
+
+        Assert.Equal({"83100001"}, read.Checks.Cast(Of ComplianceBuyListCheck)().Select(Function(check) check.SerialNumber))
+    End Sub
+
     Private Shared Function SaveCall(comments As String, callType As String) As VendorEvent
         Dim request As String = String.Empty, saved As New VendorEvent
         Call New Translator().toXML(New TelephoneCall With {.VendorId = "791", .CallDate = Date.Today, .Comments = comments, .UserID = "clinic1", .Type = callType}, request)
