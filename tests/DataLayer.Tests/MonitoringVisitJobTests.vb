@@ -122,6 +122,20 @@ Public Class MonitoringVisitJobTests
         Assert.Equal("1 5", central.ExecuteScalar("SELECT COUNT(*) || ' ' || MAX(SANCTIONPOINTS) FROM EVENT WHERE VENDORID = '362'"))
     End Sub
 
+    ''' <summary>VF2: a monitoring visit saved with an abuse noted in an area gives back the Abuse Noted follow-up it saved,
+    ''' with its id, for the Event Log to list.</summary>
+    <Fact>
+    Public Sub AVisitsAbuseNotedComesBackWithItsFollowupsId()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('363', 'Cedar Market', '3')")
+        Dim visit As New MonitoringVisit With {.VendorId = "363", .MonitorResourceID = 1, .VisitDate = Date.Today}
+        visit.Abuses.Add(New Abuse With {.VendorId = "363", .MonitorAreaID = "1"})
+        Dim saved = New VendorServicesAgent().SaveMonitoringVisitEvent(Date.Today, "Monitoring Visit", "11", visit)
+
+        Dim abuseNoted = Assert.Single(saved.FollowupActivities.Cast(Of FollowupActivity)())
+        Assert.Equal(FollowupActivitiesTypeEnum.AbuseNoted, CType(abuseNoted.Type, FollowupActivitiesTypeEnum))
+        Assert.Equal(CInt(mServices.NewCentralHelper().ExecuteScalar("SELECT ABUSEID FROM ABUSE WHERE VENDORID = '363'")), abuseNoted.FollowUpActivityId)
+    End Sub
+
     Private Shared Function Find(Of T As Control)(form As Form, name As String) As T
         Return CType(form.Controls.Find(name, True).Single(), T)
     End Function
