@@ -45,6 +45,25 @@ Public Class VendorEventsAndReportsJobTests
         Assert.True(records.VendorInvestigationReferrals(0).VendorInvestigationReferralID > 0)
     End Sub
 
+    ''' <summary>VF2 Compliance Investigation > OK with a criterion checked (064 frmHiRisk_InitiateComplianceInvestigation): the
+    ''' records saved come back with the detail row's id as the database gave it.</summary>
+    <Fact>
+    Public Sub AComplianceInvestigationsDetailComesBackWithItsId()
+        Dim records As New dsVendorInvestigationRecords
+        Dim investigation = records.VendorInvestigation.NewVendorInvestigationRow()
+        investigation.VendorInvestigationID = 5491 : investigation.VendorID = "549" : investigation.Description = "High risk"
+        records.VendorInvestigation.Rows.Add(investigation)
+        Dim detail = records.VendorInvestigationDetails.NewVendorInvestigationDetailsRow()
+        detail.VendorInvestigationID = 5491 : detail.WasAssignedBy = "C" : detail.HighRiskCriteriaID = 1
+        records.VendorInvestigationDetails.Rows.Add(detail)
+        Dim request As New IO.StringWriter
+        records.WriteXml(request, XmlWriteMode.DiffGram)
+        Dim saved As New dsVendorInvestigationRecords
+        saved.ReadXml(New IO.StringReader(ServiceInstance.VendorServices.SaveVendorInvestigation(request.ToString())))
+
+        Assert.Equal(CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT VendorInvestigationDetailsID FROM VendorInvestigationDetails WHERE VendorInvestigationID = 5491")), saved.VendorInvestigationDetails.Single().VendorInvestigationDetailsID)
+    End Sub
+
     ''' <summary>VF2 Event Log > Claims > Claim > OK (064 frmClaim): the claim is saved with its event.</summary>
     <Fact>
     Public Sub AClaimIsSaved()
