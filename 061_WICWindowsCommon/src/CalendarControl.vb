@@ -104,7 +104,7 @@ Public Class CalendarControl
             Return MyBase.YearScrollChange
         End Get
         Set(ByVal Value As Int32)
-            MyBase.YearScrollChange = 0
+            MyBase.YearScrollChange = Value
         End Set
     End Property
 
