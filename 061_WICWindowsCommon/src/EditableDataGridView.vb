@@ -1973,9 +1973,9 @@ Public Class EditableDataGridView
             Me.SuppressDataChanges = True
             Me.SuspendPaint()
 
-            Rows.Clear()
             Me.DataSource = Nothing
             Me.BindingContext = Nothing
+            Rows.Clear()
 
             ' MERGE SCHEMA
             bUpdateSchema = ObjectType Is Nothing
