@@ -383,8 +383,8 @@ Partial Public Class frmHiRisk_Analysis
         Next
 
         For Each row As DataGridViewRow In dgv.Rows
-            ' Rows hidden by the filters are always left out.
-            If row.Visible = False Then Continue For
+            ' Rows hidden by the filters, and the new-row placeholder, are always left out.
+            If row.Visible = False OrElse row.IsNewRow Then Continue For
             Dim r As System.Data.DataRow = dt.NewRow
             For Each col As DataGridViewColumn In dgv.Columns
                 If col.Visible Then
