@@ -21,4 +21,21 @@ Public Class DecimalCellTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AnEmptyQuantityCellOpensItsDecimalEditorOnZero()
+        Using form As New Form(), grid As New DataGridView(), table As New DataTable()
+            grid.Columns.Add(New WIC.Windows.Common.DataGridViewDecimalColumn With {.Name = "MaxQty", .DataPropertyName = "MaxQty"})
+            table.Columns.Add("MaxQty", GetType(Decimal))
+            table.Rows.Add(DBNull.Value)
+            form.Controls.Add(grid)
+            grid.DataSource = table
+            form.Show()
+
+            grid.CurrentCell = grid(0, 0)
+            grid.BeginEdit(True)
+
+            Assert.Equal("0", grid.EditingControl.Text)
+        End Using
+    End Sub
+
 End Class
