@@ -187,4 +187,19 @@ Public Class GridNewRowTests
         End Using
     End Sub
 
+    ''' <summary>An item added to a grid left to take new rows (its default) fills the row added, not the new-row
+    ''' placeholder below it.</summary>
+    <Fact>
+    Public Sub AnItemAddedToAGridThatTakesNewRowsFillsTheRowAdded()
+        Using form As New Form(), grid As New WIC.Windows.Common.EditableDataGridView()
+            grid.AddTextBoxColumn("Name", GetType(String))
+            form.Controls.Add(grid)
+            form.Show()
+
+            grid.AddRow(New WIC.Utilities.ServiceSite With {.Name = "North Clinic"})
+
+            Assert.Equal("North Clinic", grid(0, 0).Value)
+        End Using
+    End Sub
+
 End Class
