@@ -325,6 +325,7 @@ Public Class SpinControl
     Catch ex As Exception
       e.Handled = True
     End Try
+    MyBase.OnKeyPress(e)
   End Sub
 
   <System.Security.Permissions.SecurityPermission(System.Security.Permissions.SecurityAction.LinkDemand, Flags:=System.Security.Permissions.SecurityPermissionFlag.UnmanagedCode), _
