@@ -105,6 +105,25 @@ Public Class RefUtilDeleteJobTests
         Assert.Equal(0, CInt(mServices.NewCentralHelper().ExecuteScalar("SELECT COUNT(*) FROM BaseFoodCategoryLimits WHERE BASEFOODCATEGORYID = 'L'")))
     End Sub
 
+    <Fact>
+    Public Sub ABaseFoodCategoryLimitDeletedThenSortedIsSavedAway()
+        ' U1 Base Food Category Limits: Cash value's Child row deleted with Yes, the grid sorted by Max Qty, then Save.
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active) VALUES ('C', '1', 'L', '4', 'N', 8, 0, 8, 8, 8, 8, 1, 1, 'F', 'Y'), ('B', '1', 'L', '1', 'N', 7, 0, 7, 7, 7, 7, 1, 1, 'F', 'Y')")
+        Try
+            Using form As New WicRefUtil.frmFoodItemBaseCatLimits(CType(Nothing, System.Drawing.Icon))
+                form.Show()
+                Dim grid = CType(Member(form, "dgv"), WIC.Windows.Common.SortableDatagridvew)
+                grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("BASEFOODCATEGORYID")) = "L" AndAlso CStr(CType(r.DataBoundItem, DataRowView)("WICSTATUS")) = "C").Cells("MaxQty")
+                Answering(Sub() Run(form, "btnDeleteRow_Click", Nothing, EventArgs.Empty))
+                grid.dgv_ColumnHeaderMouseClick(grid, New DataGridViewCellMouseEventArgs(grid.Columns("MaxQty").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                Answering(Sub() Run(form, "btnSave_Click", Nothing, EventArgs.Empty))
+            End Using
+            Assert.Equal(0, CInt(mServices.NewCentralHelper().ExecuteScalar("SELECT COUNT(*) FROM BaseFoodCategoryLimits WHERE BASEFOODCATEGORYID = 'L' AND WICSTATUS = 'C'")))
+        Finally
+            mServices.NewCentralHelper().ExecuteNonQuery("DELETE FROM BaseFoodCategoryLimits WHERE BASEFOODCATEGORYID = 'L'")
+        End Try
+    End Sub
+
     ''' <summary>Runs the job, answering Yes to each box it shows; the boxes' texts.</summary>
     Private Shared Function Answering(ByVal job As Action) As List(Of String)
         Dim shown As New List(Of String)
