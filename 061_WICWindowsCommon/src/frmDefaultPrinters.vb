@@ -362,7 +362,7 @@ Partial Public Class frmDefaultPrinters
             If cboDocuments.Text <> DefaultNone Then
                 cboDocumentPaperSource.Enabled = True
                 AddTrays(Me.cboDocumentPaperSource, PrinterInfo.GetPrinterTrays(Me.cboDocuments.Text))
-                Me.cboDocumentPaperSource.SelectedIndex = 0
+                If Me.cboDocumentPaperSource.Items.Count > 0 Then Me.cboDocumentPaperSource.SelectedIndex = 0
             Else
                 cboDocumentPaperSource.DataSource = Nothing
                 cboDocumentPaperSource.Enabled = False
@@ -380,7 +380,7 @@ Partial Public Class frmDefaultPrinters
             If cboReport.Text <> DefaultNone Then
                 cboReportPaperSource.Enabled = True
                 AddTrays(Me.cboReportPaperSource, PrinterInfo.GetPrinterTrays(Me.cboReport.Text))
-                Me.cboReportPaperSource.SelectedIndex = 0
+                If Me.cboReportPaperSource.Items.Count > 0 Then Me.cboReportPaperSource.SelectedIndex = 0
             Else
                 cboReportPaperSource.DataSource = Nothing
                 cboReportPaperSource.Enabled = False
@@ -639,7 +639,7 @@ Partial Public Class frmDefaultPrinters
         If Trays.Count > Tray Then
             cb.SelectedIndex = Tray
 
-        Else
+        ElseIf Trays.Count > 0 Then
             cb.SelectedIndex = 0
 
         End If
