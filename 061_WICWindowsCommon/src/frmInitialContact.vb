@@ -524,7 +524,11 @@ Public Class frmInitialContact
                     Me.uccInitialContactDate.Value = Me.CurrentInitialContact.InitialContactDate
                 End If
 
-                Me.uccAppointmentOfferedDate.Value = Me.CurrentInitialContact.AppointmentOfferredDate
+                If Me.CurrentInitialContact.AppointmentOfferredDate = Date.MinValue Then
+                    Me.uccAppointmentOfferedDate.Value = DBNull.Value
+                Else
+                    Me.uccAppointmentOfferedDate.Value = Me.CurrentInitialContact.AppointmentOfferredDate
+                End If
                 Me.txtCommentText.Text = Me.CurrentInitialContact.Comments
 
                 If (CDate(Me.CurrentInitialContact.CreateDate.ToShortDateString()) = Date.Today()) Then
