@@ -86,6 +86,20 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({"Breastfeeding going well", "Discussed iron-rich foods"}, agent.GetHealthNotes("20000011", "1,2,").Cast(Of HealthNote)().Select(Function(n) n.Text).OrderBy(Function(t) t))
     End Sub
 
+    ''' <summary>Add SOAP Note (061 frmCreateHealthNote): the note built for the participant breaks its lines with CR LF
+    ''' alone, so the text saved (its breaks made bare LF) holds no stray CR.</summary>
+    <Fact>
+    Public Sub TheSoapNoteBuiltForTheParticipantHoldsNoStrayCarriageReturn()
+        Using form As New WIC.Windows.Common.frmCreateHealthNote()
+            form.Participant = Instance.ParticipantServicesAgent().GetParticipant("00000101")
+            form.GetType().GetMethod("CreateSoapNote", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form, Nothing)
+
+            Dim text As String = form.Controls.Find("txtNoteText", True).Single().Text
+            Assert.Contains("O:" & vbCrLf, text)
+            Assert.DoesNotContain(vbCr & vbCr, text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TheAppointmentScheduleIsTheMembersOrTheHouseholds()
         AddHousehold("10000021", "20000021", "20000022")
