@@ -122,4 +122,35 @@ Public Class ParticipantListTests
             Assert.Equal(next1, grid.Rows(1).Cells("colFDTU2").Value)
         End Using
     End Sub
+
+    ''' <summary>The local MIMETO server and database given at start-up (061 frmGetLocalServerAndDB, which
+    ''' CorrectLocalMIMETOServer shows again while the local database cannot be reached): OK on the dialog a second time
+    ''' still saves each name encrypted once, so they are read back as given.</summary>
+    <Fact>
+    Public Sub TheLocalServerGivenAgainIsSavedReadable()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim current As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = folder
+        Try
+            IO.File.WriteAllText("SessionSettings.xml", "<SessionSettings><T1></T1><T2></T2></SessionSettings>")
+            Using dialog As New WIC.Windows.Common.frmGetLocalServerAndDB()
+                Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                dialog.GetType().GetMethod("frmGetLocalServerAndDB_Load", flags).Invoke(dialog, {Nothing, EventArgs.Empty})
+                dialog.Controls.Find("cboLocalMIMETOServer", True)(0).Text = "CLINICSQL"
+                dialog.Controls.Find("cboDatabase", True)(0).Text = "WICLOCAL"
+                For i = 1 To 2
+                    dialog.GetType().GetMethod("btnOK_Click", flags).Invoke(dialog, {Nothing, EventArgs.Empty})
+                Next
+
+                Dim saved As New System.Data.DataSet()
+                saved.ReadXml("LocalMIMETOServers.xml", System.Data.XmlReadMode.ReadSchema)
+                Assert.Equal({"CLINICSQL"}, saved.Tables("Servers").Rows.Cast(Of System.Data.DataRow)().Select(Function(r) dialog.Decrypt(CStr(r("Name")))).Distinct())
+                Assert.Equal({"WICLOCAL"}, saved.Tables("Databases").Rows.Cast(Of System.Data.DataRow)().Select(Function(r) dialog.Decrypt(CStr(r("DatabaseName")))).Distinct())
+            End Using
+        Finally
+            Environment.CurrentDirectory = current
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
