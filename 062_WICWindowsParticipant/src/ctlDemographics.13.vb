@@ -76,12 +76,11 @@ Partial Public Class ctlDemographics
                 Dim dtDOB As Date = CType(uccDateOfBirth.Value, Date)
                 Dim dtCurr As Date = Date.Today
                 ' DateDiff with DateInterval.DayOfYear counts whole days, not calendar years.
-                ' Under 365 days sets Infant, and 365 to 1825 days sets Child. At 1826 days or
-                ' more, the status is left as it is. For example, a birth date 400 days ago gives
-                ' Child. Because the count is in raw days, a leap day inside the span moves the
-                ' one-year boundary by a day. A birth date in the future gives a negative count
-                ' and therefore Infant.
-                If DateDiff(DateInterval.DayOfYear, dtDOB, dtCurr) < 365 Then
+                ' Before the first birthday sets Infant, and from then to 1825 days sets Child.
+                ' At 1826 days or more, the status is left as it is. For example, a birth date
+                ' 400 days ago gives Child. A birth date in the future is before the first
+                ' birthday and therefore gives Infant.
+                If dtDOB.AddYears(1) > dtCurr Then
                     cboWICStatus.SelectedValue = Enums.WicStatusCode.Infant   'must be an infant
                 ElseIf DateDiff(DateInterval.DayOfYear, dtDOB, dtCurr) >= 365 And DateDiff(DateInterval.DayOfYear, dtDOB, dtCurr) < 1826 Then
                     cboWICStatus.SelectedValue = Enums.WicStatusCode.Child 'must be a child
@@ -545,7 +544,7 @@ Partial Public Class ctlDemographics
 
     Private Sub btnViewDupe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewDupe.Click
         Try
-            If dgDupes.SelectedRows IsNot Nothing Then
+            If dgDupes.SelectedRows.Count > 0 Then
                 ' The argument passed on is the stored key followed by " READONLY".
                 ' DisplayParticipantFolderWindow then appends the application mode. The result has
                 ' the form "<id> <agency> <site> READONLY CLINIC".
