@@ -791,12 +791,14 @@ Partial Public Class frmGenerateReports
 
         rosterDialog.AgencyId = mAgencyID
         rosterDialog.ShowDialog()
+        rosterDialog.Dispose()
     End Sub
 
     Private Sub ShowClassAttendanceReportDialog()
         Dim attRptDlg As New WIC.Windows.Calendar.frmGenerateClassAttendance
 
         attRptDlg.ShowDialog()
+        attRptDlg.Dispose()
     End Sub
 
     ''' <summary>
@@ -877,6 +879,7 @@ Partial Public Class frmGenerateReports
     Public Sub GenerateOutreachListingReport()
         Dim frmAgencyOutreach As New WIC.AgencyOutreach.frmPrintAgencyListing()
         frmAgencyOutreach.ShowDialog()
+        frmAgencyOutreach.Dispose()
     End Sub
 
     Private Sub GenerateAverageParticipantsPerFormulaType()
@@ -1073,6 +1076,7 @@ Partial Public Class frmGenerateReports
 
         frmICertRptDlg.AgencyID = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
         frmICertRptDlg.ShowDialog()
+        frmICertRptDlg.Dispose()
     End Sub
 
     Private Sub GenerateParticipationByPriorityCategoryEthnicityReport()
@@ -1143,6 +1147,7 @@ Partial Public Class frmGenerateReports
                     End If
                 End With
             End If
+            repDlg.Dispose()
         Catch ex As Exception
             Throw ex
         End Try
