@@ -467,6 +467,7 @@ Partial Public Class ctlDemographics
                             mBrokenRules.Add(Rule.LevelTypeEnum.Warning, "The household demographics changes must be communicated to JP Morgan in order to be saved.", "", "")
 
                         End If
+                        lForm.Dispose()
                     End If
                 End If
             End If
