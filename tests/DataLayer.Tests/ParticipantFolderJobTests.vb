@@ -300,4 +300,32 @@ Public Class ParticipantFolderJobTests
         Assert.Equal(9061, Instance.ParticipantServicesAgent().GetDietIntakeAgeCategory("I", "M", 7).AgeCategoryId)
     End Sub
 
+    ''' <summary>P2 CPA review as the folder opens (062 CpaReview): an infant of 10 months certified 2 months ago.</summary>
+    Private Shared Function CpaInfant() As WIC.Participant.Participant
+        Return New WIC.Participant.Participant With {.StateWicId = "20000901",
+            .Member = New Member With {.StateWicId = "20000901", .HouseholdId = "10000901", .WicStatusCode = "I", .CertificationId = 901, .DateOfBirth = Today.AddMonths(-10)},
+            .Certification = New Certification With {.StartDate = Today.AddMonths(-2)}, .Child = New Child With {.AmountBreastfeedingCode = "1"},
+            .BloodworkItems = New BloodworkItems, .IncomeContacts = New IncomeContacts, .FoodPrescriptions = New WIC.FoodInstruments.FoodPrescriptions}
+    End Function
+
+    ''' <summary>Its latest blood work, taken since the certification began, is the one the first-birthday check reads.</summary>
+    <Fact>
+    Public Sub TheCpaReviewAsksNoInfantBloodWorkWhenTheLatestResultIsSinceTheCertification()
+        Dim infant = CpaInfant()
+        infant.BloodworkItems.Add(New Bloodwork With {.ResultDate = Today.AddMonths(-4)})
+        infant.BloodworkItems.Add(New Bloodwork With {.ResultDate = Today.AddMonths(-1)})
+
+        Assert.DoesNotContain("Blood work required before first birthday", New WIC.Windows.Participant.CpaReview(infant).GetAlerts().Cast(Of Alert)().Select(Function(a) a.MessageText))
+    End Sub
+
+    ''' <summary>Its latest income screening, no longer pending proof, is the one the income check reads.</summary>
+    <Fact>
+    Public Sub TheCpaReviewAsksNoIncomeProofWhenTheLatestScreeningHasIt()
+        Dim infant = CpaInfant()
+        infant.IncomeContacts.Add(New IncomeContact With {.ScreenDate = Today.AddMonths(-3), .IsPendingProof = True})
+        infant.IncomeContacts.Add(New IncomeContact With {.ScreenDate = Today.AddMonths(-2), .IsPendingProof = False})
+
+        Assert.DoesNotContain("Proof of Income Required", New WIC.Windows.Participant.CpaReview(infant).GetAlerts().Cast(Of Alert)().Select(Function(a) a.MessageText))
+    End Sub
+
 End Class
