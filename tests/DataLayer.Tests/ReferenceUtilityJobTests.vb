@@ -218,4 +218,26 @@ Public Class ReferenceUtilityJobTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TheChangesToConfirmListAMaterialWhoseIdIsPastTheShortRange()
+        ' As the materials window's OK lists the changes to confirm (frmMaterials ConfirmChanges, 061 frmViewDataSetChanges):
+        ' a renamed material of id 40000.
+        Dim material As New DataTable("MATERIAL")
+        material.Columns.Add("MATERIALID", GetType(Integer))
+        material.Columns.Add("NAME", GetType(String))
+        material.Rows.Add(40000, "Formula guide")
+        material.AcceptChanges()
+        material.Rows(0)("NAME") = "Formula guide 2"
+        Dim changes As New DataSet()
+        changes.Tables.Add(material)
+
+        Using window As New WIC.Windows.Common.frmViewDataSetChanges With {.UpdatedDataSet = changes, .TableName = "MATERIAL", .IDColumnName = "MATERIALID", .AddDelColumnName = "NAME", .IgnoreColumns = New ArrayList()}
+            window.InitDataGridView()
+            window.GetType().GetMethod("PopulateData2Grid", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(window, Nothing)
+            Dim grid = CType(window.Controls.Find("dgvChanges", True)(0), System.Windows.Forms.DataGridView)
+
+            Assert.Equal({"40000 NAME Formula guide 2 Modified"}, grid.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of System.Windows.Forms.DataGridViewCell)().Select(Function(c) c.Value))))
+        End Using
+    End Sub
+
 End Class
