@@ -49,10 +49,10 @@ Partial Public Class ctlDemographics
                 .DisplayMember = "Name"
                 .SelectedIndex = -1
             End With
-            AddHandler cboResidenceCounty.SelectedIndexChanged, AddressOf cboResidenceCounty_SelectedIndexChanged
         Catch ex As Exception
             Throw ex
         Finally
+            AddHandler cboResidenceCounty.SelectedIndexChanged, AddressOf cboResidenceCounty_SelectedIndexChanged
             hivList = Nothing
         End Try
     End Sub
