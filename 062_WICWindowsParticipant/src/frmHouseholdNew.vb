@@ -350,11 +350,11 @@ Partial Public Class frmHouseholdNew
             If Me.mUpdatingZIP = False Then
                 Me.EnableZIP(False, True)
             End If
-            AddHandler cboResidenceCounty.SelectedIndexChanged, AddressOf cboResidenceCounty_SelectedIndexChanged
 
         Catch ex As Exception
             Throw (ex)
         Finally
+            AddHandler cboResidenceCounty.SelectedIndexChanged, AddressOf cboResidenceCounty_SelectedIndexChanged
             counties = Nothing
         End Try
     End Sub
