@@ -444,6 +444,7 @@ Partial Public Class frmHouseholdNew
         Dim numberOfEntries As Integer
         Dim cityNameList As String
         Dim citiesFoundIn As Wic.Utilities.CountyCityByZip
+        Dim listedCities As New System.Collections.Generic.List(Of Wic.Utilities.CountyCityByZip)
         Dim ZIPCodePassed As Boolean
 
         Try
@@ -530,6 +531,7 @@ Partial Public Class frmHouseholdNew
                                 ' bound on the picker index accepted below.
                                 If resultsListItems.IndexOf(cityNameList) = -1 Then
                                     resultsListItems = resultsListItems & "|" & cityNameList
+                                    listedCities.Add(citiesFoundIn)
                                     numberOfEntries = numberOfEntries + 1
                                 End If
                             End If
@@ -559,11 +561,11 @@ Partial Public Class frmHouseholdNew
                                     ' The state is set before the county and city, for the
                                     ' same reason as above. The county and city are then
                                     ' selected by display text rather than by code.
-                                    umeResidenceState.Text = citySelection.Item(selectFromList.SelectedItem).StateCode
+                                    umeResidenceState.Text = listedCities(selectFromList.SelectedItem).StateCode
 
                                     'Sorted list selection
-                                    cboResidenceCounty.Text = citySelection.Item(selectFromList.SelectedItem).CountyName
-                                    cboResidenceCity.Text = citySelection.Item(selectFromList.SelectedItem).CityName
+                                    cboResidenceCounty.Text = listedCities(selectFromList.SelectedItem).CountyName
+                                    cboResidenceCity.Text = listedCities(selectFromList.SelectedItem).CityName
                                 Else
                                     umeResidenceZip.Focus()
                                 End If
