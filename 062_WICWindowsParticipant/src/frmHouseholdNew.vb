@@ -949,8 +949,7 @@ Partial Public Class frmHouseholdNew
                     Else
                         If cityByCountyItem.Count > 1 Then
                             Dim ZIPCodePassed As Boolean = True
-                            ' Sorted by ZIP so the picker's index lines up with
-                            ' cityByCountyItem.Item below.
+                            ' Sorted by ZIP so the picker lists the ZIPs in ascending order.
                             cityByCountyItem.Sort("ZipCode", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
                             Dim resultsListItems As String = ""
                             Dim numberOfEntries As Integer = 0
@@ -978,7 +977,7 @@ Partial Public Class frmHouseholdNew
                                     Dim result As DialogResult = .ShowDialog()
                                     If result = System.Windows.Forms.DialogResult.OK Then
                                         If CType(.SelectedItem, Integer) >= 0 And CType(.SelectedItem, Integer) < numberOfEntries Then
-                                            umeResidenceZip.Text = cityByCountyItem.Item(CType(.SelectedItem, Integer)).ZipCode & "0000"
+                                            umeResidenceZip.Text = resultsListItems.Split("|"c)(CType(.SelectedItem, Integer)) & "0000"
                                         Else
                                             cboResidenceCity.Focus()
                                         End If
