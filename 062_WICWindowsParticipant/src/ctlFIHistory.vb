@@ -492,7 +492,7 @@ Public Class ctlFIHistory
                     End If
 
                     '-- Add check item to check
-                    ItemNode = New Infragistics.Win.UltraWinTree.UltraTreeNode(FoodItem.FoodInstrumentId.ToString + FoodItem.DistributionItemId.ToString + FoodItem.FoodItemId.ToString, TextToDisplay.ToString)
+                    ItemNode = New Infragistics.Win.UltraWinTree.UltraTreeNode(FoodItem.FoodInstrumentId.ToString + "|" + FoodItem.DistributionItemId.ToString + "|" + FoodItem.FoodItemId.ToString, TextToDisplay.ToString)
                     ItemNode.Tag = FoodItem
 
                     e.TreeNode.Nodes.Add(ItemNode)
@@ -507,7 +507,7 @@ Public Class ctlFIHistory
                         For Each WordPiece In WordSplitArray
 
                             If WordPiece <> String.Empty Then
-                                Dim ReplaceOrVoidInfoNode As UltraTreeNode = New UltraTreeNode(FoodItem.FoodInstrumentId.ToString + FoodItem.FoodItemId.ToString + index.ToString, WordPiece)
+                                Dim ReplaceOrVoidInfoNode As UltraTreeNode = New UltraTreeNode(ItemNode.Key + "#" + index.ToString, WordPiece)
                                 ReplaceOrVoidInfoNode.LeftImages.Add(0)
                                 ItemNode.Nodes.Add(ReplaceOrVoidInfoNode)
                             End If
