@@ -321,7 +321,11 @@ Partial Public Class ctlHealthInformation
                 If Format(mParticipant.Child.BreastfeedingEndDate, "MM/dd/yyyy") <> CDate(Nothing) Then
                     Me.uccBreastfeedEndDate.Value = CDate(Format(mParticipant.Child.BreastfeedingEndDate, "MM/dd/yyyy"))
                 End If
-                Me.uccDateBreastfeedingVerified.Value = CDate(Format(mParticipant.Child.BfVerifiedDate, "MM/dd/yyyy"))
+                If Format(mParticipant.Child.BfVerifiedDate, "MM/dd/yyyy") <> CDate(Nothing) Then
+                    Me.uccDateBreastfeedingVerified.Value = CDate(Format(mParticipant.Child.BfVerifiedDate, "MM/dd/yyyy"))
+                Else
+                    Me.uccDateBreastfeedingVerified.Value = DBNull.Value
+                End If
                 If Format(mParticipant.Child.BreastfeedingBeganDate, "MM/dd/yyyy") <> CDate(Nothing) Then
                     Me.uccBreastfeedStartDate.Value = CDate(Format(mParticipant.Child.BreastfeedingBeganDate, "MM/dd/yyyy"))
                 End If
