@@ -23,4 +23,25 @@ Public Class PostpartumBmiTests
         End Using
     End Sub
 
+    ''' <summary>Issue 141: with the postpartum LMP Start Date empty (the pregnancy page's filled) the BMI stays blank;
+    ''' it ended on 'Conversion from type DBNull to type Date'.</summary>
+    <Fact>
+    Public Sub AnEmptyPostpartumLmpStartDateLeavesTheBmiBlank()
+        Using page As New WIC.Windows.Participant.ctlHealthInformation()
+            Dim participant As New WIC.Participant.Participant()
+            participant.Member = New WIC.Participant.Member()
+            participant.Member.DateOfBirth = #3/14/1995#
+            participant.AnthropContacts = New WIC.Participant.AnthropContacts()
+            page.Participant = participant
+            CType(page.Controls.Find("uccLMPStartDate", True).Single(), WIC.Windows.Common.CalendarControl).Value = #2/15/2026#
+            CType(page.Controls.Find("uccLMPStartDatePostpartum", True).Single(), WIC.Windows.Common.CalendarControl).Value = DBNull.Value
+            page.Controls.Find("umeWeightGained", True).Single().Text = "25"
+            page.Controls.Find("umeWeightAtDelivery", True).Single().Text = "175"
+
+            page.CalculateBMIPP()
+
+            Assert.Equal("", page.Controls.Find("lblBMIValuePP", True).Single().Text)
+        End Using
+    End Sub
+
 End Class
