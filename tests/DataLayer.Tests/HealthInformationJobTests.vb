@@ -121,4 +121,42 @@ Public Class HealthInformationJobTests
         Assert.Null(mother.PostPartumInfants)
     End Sub
 
+    ''' <summary>Runs one of the Health Information page's private steps.</summary>
+    Private Shared Sub RunStep(page As WIC.Windows.Participant.ctlHealthInformation, name As String)
+        GetType(WIC.Windows.Participant.ctlHealthInformation).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page, Nothing)
+    End Sub
+
+    ''' <summary>Issue 141: the Reasons Stopped Breastfeeding picked for a child with none stored are kept (062
+    ''' ctlHealthInformation OnGetControlValuesInfantChild); they were dropped.</summary>
+    <Fact>
+    Public Sub TheStopReasonsPickedForAChildWithNoneStoredAreKept()
+        Dim participant As New Participant()
+        participant.StateWicId = "20060041"
+        participant.Member = New Member()
+        participant.Member.StateWicId = "20060041"
+        participant.Child = New Child()
+        participant.Child.StateWicId = "20060041"
+        Dim weaned As New DictionaryListItem()
+        weaned.ExternalID = "3"
+        weaned.Description = "Baby weaned"
+        Dim reasonList As New DictionaryListItems()
+        reasonList.Add(weaned)
+
+        Using page As New WIC.Windows.Participant.ctlHealthInformation()
+            page.Participant = participant
+            Dim reasons = CType(page.Controls.Find("lstBreastfeedReasonsStopped", True).Single(), ListBox)
+            reasons.BindingContext = New BindingContext()
+            reasons.DataSource = reasonList
+            reasons.DisplayMember = "Description"
+            reasons.ValueMember = "ExternalID"
+            reasons.SetSelected(0, True)
+
+            RunStep(page, "OnGetControlValuesInfantChild")
+        End Using
+
+        Assert.NotNull(participant.ChildBfStoppedReasons)
+        Assert.Equal(1, participant.ChildBfStoppedReasons.Count)
+        Assert.Equal("3", participant.ChildBfStoppedReasons.Item(0).StoppedBreastfeedingReasonCode)
+    End Sub
+
 End Class
