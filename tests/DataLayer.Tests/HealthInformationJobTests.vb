@@ -159,4 +159,27 @@ Public Class HealthInformationJobTests
         Assert.Equal("3", participant.ChildBfStoppedReasons.Item(0).StoppedBreastfeedingReasonCode)
     End Sub
 
+    ''' <summary>Issue 141: a postpartum mother's locked, checked Diabetes box keeps her diabetes history (062
+    ''' ctlHealthInformation OnGetControlValuesBFandNonBF); the postpartum flag was written instead.</summary>
+    <Fact>
+    Public Sub ALockedCheckedDiabetesBoxKeepsHerDiabetesHistory()
+        Dim participant As New Participant()
+        participant.StateWicId = "20060051"
+        participant.Member = New Member()
+        participant.Member.StateWicId = "20060051"
+        participant.Woman = New Woman()
+        participant.Postpartum = New Postpartum()
+
+        Using page As New WIC.Windows.Participant.ctlHealthInformation()
+            page.Participant = participant
+            Dim diabetes = CType(page.Controls.Find("chkDiabetesMellitusPP", True).Single(), Infragistics.Win.UltraWinEditors.UltraCheckEditor)
+            diabetes.Checked = True
+            diabetes.Enabled = False
+
+            RunStep(page, "OnGetControlValuesBFandNonBF")
+        End Using
+
+        Assert.True(participant.Woman.HasHistoryDiabetesMellitus)
+    End Sub
+
 End Class
