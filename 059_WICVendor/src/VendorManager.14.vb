@@ -130,7 +130,12 @@ Partial Public Class VendorManager
                 fa.FollowUpActivityId = monitoringVisit.MonitoringVisitId
                 fa.FollowupActivities = largeList
 
-                DBHelper.Save(monitoringVisit)
+                ' fa is new (saving it would insert a second follow-up), so the stored one is updated.
+                Dim storedFollowup As New FollowupActivity
+                storedFollowup.FollowUpActivityId = fa.FollowUpActivityId
+                DBHelper.Load(storedFollowup)
+                storedFollowup.StartDate = startDate
+                SaveFollowupActivityWithUserIDFix(storedFollowup)
                 monitoringVisit.MonitoringVisitId = fa.FollowUpActivityId
                 DBHelper.Save(monitoringVisit)
 
