@@ -136,6 +136,22 @@ Public Class MonitoringVisitJobTests
         Assert.Equal(CInt(mServices.NewCentralHelper().ExecuteScalar("SELECT ABUSEID FROM ABUSE WHERE VENDORID = '363'")), abuseNoted.FollowUpActivityId)
     End Sub
 
+    ''' <summary>VF2: a follow-up monitoring visit saved again with a new start date keeps its one follow-up, which takes
+    ''' the new date.</summary>
+    <Fact>
+    Public Sub AFollowupVisitSavedAgainKeepsItsOneFollowupWithTheNewDate()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('364', 'Elm Market', '3')")
+        Dim visitEvent = New VendorServicesAgent().SaveMonitoringVisitEvent(Date.Today, "Monitoring Visit", "11", New MonitoringVisit With {.VendorId = "364", .MonitorResourceID = 1, .VisitDate = Date.Today})
+        Dim followup = New VendorServicesAgent().SaveMonitoringVisitFollowup(Date.Today, visitEvent.EventId, True, visitEvent.EventId, "", New MonitoringVisit With {.VendorId = "364", .MonitorResourceID = 1, .VisitDate = Date.Today})
+        Dim again As New MonitoringVisit
+        Call New DRALENIA.BPDS.DataAccess.Translator().fromXML(ServiceInstance.VendorServices().GetMonitoringVisit(followup.FollowUpActivityId), again)
+
+        Call New VendorServicesAgent().SaveMonitoringVisitFollowup(Date.Today.AddDays(1), visitEvent.EventId, True, visitEvent.EventId, "", again)
+
+        Assert.Equal("1 " & Date.Today.AddDays(1).ToString("yyyy-MM-dd"), central.ExecuteScalar("SELECT COUNT(*) || ' ' || substr(MAX(STARTDATE), 1, 10) FROM FOLLOWUPACTIVITY WHERE VENDORID = '364'"))
+    End Sub
+
     Private Shared Function Find(Of T As Control)(form As Form, name As String) As T
         Return CType(form.Controls.Find(name, True).Single(), T)
     End Function
