@@ -124,6 +124,7 @@ Public Class ctlIncomeHistory
             ' Both caches are rebuilt from the service for every household member on each bind, so
             ' HouseholdMembers must be set first.
             LoadIncomeContactsANDAdjEligContactsCache()
+            mOtherHouseholdAdjuctives = New AdjunctiveEligibilityContact
 
             tvIncomeContacts.Nodes.Clear()
             imagelist.Images.Add(resManager.GetImage(ResourceManager.ImageList16.FilledFolder))
@@ -300,7 +301,7 @@ Public Class ctlIncomeHistory
                                 Else
                                     ' A household ID name and proof code already in the text is
                                     ' not repeated when several members' rows carry it.
-                                    If InStr(sb2.ToString(), strAdjunID & " [" & proofCode, CompareMethod.Binary) = 0 Then
+                                    If InStr(sb2.ToString(), strAdjunID & " [" & proofCode & "]", CompareMethod.Binary) = 0 Then
                                         sb2.Append(CommaWithSpace).Append(strAdjunID).Append(" ").Append(ProofCodeSeperatorStart).Append(proofCode).Append(ProofCodeSeperatorEnd)
                                     End If
 
