@@ -79,7 +79,11 @@ Public Class ctlInterviewAgencyTab
             objImageList.Images.Add(objResourceManager.GetImage(12))
             objImageList.Images.Add(objResourceManager.GetImage(23))
 
+            Dim objOldImageList As ImageList = tvVenaContacts.ImageList
             tvVenaContacts.ImageList = objImageList
+            If objOldImageList IsNot Nothing AndAlso objOldImageList IsNot objImageList Then
+                objOldImageList.Dispose()
+            End If
             tvVenaContacts.HideSelection = False
 
             If Me.Participant.VenaContacts Is Nothing OrElse Me.Participant.VenaContacts.Count = 0 Then
@@ -433,6 +437,7 @@ Public Class ctlInterviewAgencyTab
                         Me.Cursor = Cursors.WaitCursor
                         'Delete the contact
                         ServiceAgents.Instance.ParticipantServicesAgent.DeleteNutritionAssessmentContact(Me.Participant.StateWicId, objContact.ContactDate)
+                        tvVenaContacts.Nodes.Remove(objNode)
 
                         ' Reloads the participant after the delete so the risk-factor
                         ' recalculation below sees only the remaining contacts.
@@ -461,9 +466,8 @@ Public Class ctlInterviewAgencyTab
 
                     Finally
                         'Refresh the Participant Tree View
-                        tvVenaContacts.Nodes.Remove(objNode)
-                        ' The node removal above and this refresh run even when a service call
-                        ' throws; the exception then reaches the outer handler.
+                        ' This refresh runs even when a service call throws; the exception
+                        ' then reaches the outer handler.
                         Me.OnRefreshParent()
 
                     End Try
