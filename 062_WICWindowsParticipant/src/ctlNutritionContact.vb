@@ -250,7 +250,9 @@ Public Class ctlNutritionContact
             oImageList.Images.Add(mResourceManager.GetImage(26))
             oImageList.Images.Add(mResourceManager.GetImage(40))
             oImageList.Images.Add(mResourceManager.GetImage(92))
+            Dim oOldImageList As System.Windows.Forms.ImageList = Me.tvNutritionEducation.ImageList
             Me.tvNutritionEducation.ImageList = oImageList
+            If Not oOldImageList Is Nothing Then oOldImageList.Dispose()
 
             oTopicList = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.EducationContactType, False, False)
             oGoalContacts = Me.Participant.GoalContacts
@@ -369,7 +371,7 @@ Public Class ctlNutritionContact
                 oGoalContacts.Sort("ContactDate", SortDirection.Ascending)
 
                 ' The goal dictionary depends on the member's WIC status. A goal contact whose
-                ' GoalCode is not in the chosen list gets no node and does not advance iCount.
+                ' GoalCode is not in the chosen list gets no node but still advances iCount.
                 If Me.Participant.Member.WicStatusCode = WicStatusCode.Child Then
                     oGoalTopicList = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.ChildGoal, False, False)
                 ElseIf Me.Participant.Member.WicStatusCode = "I" Then
@@ -389,13 +391,12 @@ Public Class ctlNutritionContact
                             sDateLog.Append(String.Format(DateLogLower, oGoalContact.CreateDate, oGoalContact.ContactDate))
 
                             oTopicNode = New System.Windows.Forms.TreeNode(sDateLog.ToString())
-                            ' Tag counts only the goal nodes actually added. AfterSelect uses it
-                            ' as the index into the Goals collection.
+                            ' Tag is the goal contact's position in the Goals collection.
+                            ' AfterSelect uses it as the index into that collection.
                             oTopicNode.Tag = iCount
                             oTopicNode.ImageIndex = 2
                             oTopicNode.SelectedImageIndex = 2
                             oTopNode.Nodes.Add(oTopicNode)
-                            iCount = iCount + 1
 
                             With oTopicNode
 
@@ -409,13 +410,14 @@ Public Class ctlNutritionContact
                             Exit For
                         End If
                     Next
+                    iCount = iCount + 1
                 Next
 
 
                 ' Expands the Education Contacts root and its first child.
                 Me.tvNutritionEducation.Nodes(0).Expand()
 
-                If Not Me.tvNutritionEducation.Nodes(0).NextNode Is Nothing Then
+                If Me.tvNutritionEducation.Nodes(0).Nodes.Count > 0 Then
                     If Not Me.tvNutritionEducation.Nodes(0).Nodes(0) Is Nothing Then
                         Me.tvNutritionEducation.Nodes(0).Nodes(0).Expand()
                     End If
@@ -724,6 +726,7 @@ Public Class ctlNutritionContact
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
 
         Finally
+            oMaterialContact.Dispose()
             oMaterialContact = Nothing
             Me.Cursor = Cursors.Default
 
@@ -758,6 +761,7 @@ Public Class ctlNutritionContact
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
 
         Finally
+            oEducationaContact.Dispose()
             oEducationaContact = Nothing
             Me.Cursor = Cursors.Default
 
@@ -918,6 +922,7 @@ Public Class ctlNutritionContact
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
 
         Finally
+            oGoal.Dispose()
             oGoal = Nothing
             Me.Cursor = Cursors.Default
 
@@ -954,6 +959,7 @@ Public Class ctlNutritionContact
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
 
         Finally
+            oEducationContact.Dispose()
             oEducationContact = Nothing
             Me.Cursor = Cursors.Default
 
@@ -983,6 +989,7 @@ Public Class ctlNutritionContact
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
 
         Finally
+            oPeerCounselorReferral.Dispose()
             oPeerCounselorReferral = Nothing
             Me.Cursor = Cursors.Default
 
@@ -991,15 +998,16 @@ Public Class ctlNutritionContact
 
     Private Sub btnEditContact_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEditContact.Click
         Me.Cursor = Cursors.WaitCursor
-        Dim oGoal As New frmGoal
-        Dim oPeerCounselorReferral As New frmPeerCounselorReferral
-        Dim oMaterialContact As New frmMaterialContact
+        Dim oGoal As frmGoal = Nothing
+        Dim oPeerCounselorReferral As frmPeerCounselorReferral = Nothing
+        Dim oMaterialContact As frmMaterialContact = Nothing
 
         Try
             ' Editing requires Edit access; Add access alone is refused.
             If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Edit, FeatureTypeEnum.EducationContactAddUpdate) Then
 
                 If mMaterialSelected AndAlso mContactMethod.StartsWith(Material) Then
+                    oMaterialContact = New frmMaterialContact
                     With oMaterialContact
                         .Mode = frmMaterialContact.ModeEnum.etEdit
                         ' The materials form gets the date taken from the selected node and the
@@ -1040,9 +1048,11 @@ Public Class ctlNutritionContact
                             Me.Refresh()
                             RestoreNodeStates(True)
                         End If
+                        .Dispose()
 
                     End With
                 ElseIf mContactMethod.StartsWith(GoalSetting) Then
+                    oGoal = New frmGoal
                     With oGoal
                         .Mode = WIC.Windows.Participant.frmGoal.ModeEnum.etEdit
                         .Participant = CType(Me.Participant, WIC.Participant.Participant)
@@ -1057,6 +1067,7 @@ Public Class ctlNutritionContact
                     End With
                 ElseIf mContactMethod.StartsWith(Referral) Then
                     SaveNodeStates(True)
+                    oPeerCounselorReferral = New frmPeerCounselorReferral
                     With oPeerCounselorReferral
                         .Mode = frmPeerCounselorReferral.ModeEnum.etEdit
                         .Participant = CType(Me.Participant, WIC.Participant.Participant)
@@ -1078,6 +1089,9 @@ Public Class ctlNutritionContact
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
 
         Finally
+            If Not oGoal Is Nothing Then oGoal.Dispose()
+            If Not oPeerCounselorReferral Is Nothing Then oPeerCounselorReferral.Dispose()
+            If Not oMaterialContact Is Nothing Then oMaterialContact.Dispose()
             oGoal = Nothing
             oMaterialContact = Nothing
             Me.Cursor = Cursors.Default
