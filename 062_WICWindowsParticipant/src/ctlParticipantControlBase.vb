@@ -69,8 +69,8 @@ Public Class ctlParticipantControlBase
         End Set
 
         Get
-            ' Every read copies control values into the participant first, so reading the property
-            ' changes it.
+            ' Once loaded, every read copies control values into the participant first, so reading
+            ' the property changes it.
             GetControlValues()
             Return mParticipant
         End Get
@@ -111,7 +111,7 @@ Public Class ctlParticipantControlBase
 #Region "Private Subs"
 
     Private Sub GetControlValues()
-        If Not mParticipant Is Nothing Then 'Not getting new participant
+        If Not mParticipant Is Nothing AndAlso mLoaded Then 'Not getting new participant
             OnGetControlValues()
         End If
     End Sub
