@@ -79,10 +79,9 @@ Partial Public Class ctlQuestion
     <System.ComponentModel.DefaultValue(False)> _
     Public Overridable Property RequireAnswer() As Boolean
         Get
-            ' The getter reads the same column visibility that ShowRequireAnswer sets, so changing
-            ' ShowRequireAnswer also changes what this returns. The IsRequired flags are left
-            ' untouched.
-            Return tlpLayout.ColumnVisible(ColumnIndex.RequireAnswer)
+            ' The getter reads the IsRequired flags of the answer controls, so changing
+            ' ShowRequireAnswer does not change what this returns.
+            Return IsRequired(cboAnswer) OrElse IsRequired(lstAnswer) OrElse IsRequired(txtShortAnswer)
         End Get
         Set(ByVal value As Boolean)
             ' All three answer controls are flagged together, whichever answer type is showing.
