@@ -304,11 +304,11 @@ Public Class ctlReferrals
                 mParticipant.ReferralContactListItems = mReferralContactListItems
                 'This code block updates contact list items added in the cert with the certification start date
                 If Not mParticipant.Certification Is Nothing Then
-                    ' In certification script mode every contact in the list is stamped with
-                    ' the certification start date, not only new ones. GetNodeCertStartDate
+                    ' In certification script mode each new contact in the list is stamped with
+                    ' the certification start date. GetNodeCertStartDate
                     ' later reads that stamp to block deletion from the participant folder.
                     For Each contact As ReferralContactListItem In mReferralContactListItems
-                        If Mode = ctlParticipantControlBase.ModeEnum.CertGuidedScript Then
+                        If Mode = ctlParticipantControlBase.ModeEnum.CertGuidedScript AndAlso contact.IsNew Then
                             contact.CertStartDate = mParticipant.Certification.StartDate
                         End If
                     Next
@@ -719,6 +719,7 @@ Public Class ctlReferrals
                     RefreshTree()
 
                 End If
+                f.Dispose()
 
             Else
                 MsgBox(mResourceManager.GetString(5074D), MsgBoxStyle.Exclamation, MessageBoxCaption)
@@ -1146,6 +1147,7 @@ Public Class ctlReferrals
             ' mParticipant. The whole screen is then reloaded from it, which also re-evaluates
             ' the copy button.
             mParticipant = copyReferralsForm.Participant
+            copyReferralsForm.Dispose()
             OnSetControlValues()
 
         End If
