@@ -58,7 +58,9 @@ Public Class ctlRiskFactors
             imageList1.Images.Add(objResourceManager.GetImage(87D))
             imageList1.Images.Add(objResourceManager.GetImage(89D))
 
+            Dim oldImageList As ImageList = tvRiskFactors.ImageList
             tvRiskFactors.ImageList = imageList1
+            If oldImageList IsNot Nothing AndAlso oldImageList IsNot imageList1 Then oldImageList.Dispose()
 
             Dim parentNode As TreeNode = tvRiskFactors.Nodes.Add(ParentNodeHeader)
 
