@@ -699,7 +699,7 @@ Public Class frmAddBloodwork
             ' Risk factors are recalculated only when the business rule allows it, a certification
             ' exists, and the member was not invoked by CGS. A save that leaves no risk factors
             ' produces a warning.
-            If LocalCache.BusinessRules.IsAssignRiskFactorsAllowed AndAlso Participant.Certification IsNot Nothing Then
+            If Me.DialogResult <> System.Windows.Forms.DialogResult.Cancel AndAlso LocalCache.BusinessRules.IsAssignRiskFactorsAllowed AndAlso Participant.Certification IsNot Nothing Then
                 If Not mParticipant.Member.InvokedByCGS Then
                     WIC.Common.Logger.Write("Add Risk Factors - frmBloodwork - SaveParticipant")
                     If ServiceAgents.Instance.ParticipantServicesAgent.HasChangeInRiskfactors(Me.Participant.Member.StateWicId) Then
