@@ -357,9 +357,13 @@ Public Class frmAddHeightWeight
             ' previous text.
             If DateTime.Compare(mParticipant.Member.DateOfBirth, DateTime.MinValue) <> 0 Then
                 Dim lParticipantAge As New Age
-                ' Age here is measured to today, not to the measurement date. A back-dated entry
-                ' for a child who has since turned 2 still gets a BMI.
-                GetAge(mParticipant.Member.DateOfBirth, Today, lParticipantAge)
+                ' Age here is measured to the measurement date, or to today when no date is
+                ' entered.
+                Dim lAgeDate As Date = Today
+                If uccMeasurementDate.Value IsNot System.DBNull.Value Then
+                    lAgeDate = CDate(uccMeasurementDate.Value)
+                End If
+                GetAge(mParticipant.Member.DateOfBirth, lAgeDate, lParticipantAge)
                 'BMI is not calculated for the participant to less than 2 years age rather "N/A" is shown instead.
                 If (lParticipantAge.Years >= 2) Then
                     Dim lHeightCm As Double, lWeightKg As Double
@@ -926,6 +930,10 @@ _Exit:
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
+            If mBrokenRules IsNot Nothing Then
+                mBrokenRules.Add(Rule.LevelTypeEnum.Breaking, ex.Message, _
+                                 CStr(uccMeasurementDate.Tag), String.Empty)
+            End If
         End Try
     End Sub
 
