@@ -257,7 +257,11 @@ Public Class frmAddIncomeLineItem
       txtNumberOfMonths.Enabled = False
       txtNumberOfMonths.Text = MinimumNumberOfMonths
       txtNumberOfPeriods.Enabled = False
-      txtNumberOfPeriods.Text = NumberOfMonthsBiWeekly
+      If radsemimonthly.Checked = True Then
+        txtNumberOfPeriods.Text = NumberOfMonthsSemiMonthly
+      Else
+        txtNumberOfPeriods.Text = NumberOfMonthsBiWeekly
+      End If
 
     Else
       txtNumberOfMonths.Enabled = False
@@ -627,6 +631,7 @@ Public Class frmAddIncomeLineItem
       SetDefaultValues()
       radMonthly.Checked = True
       SetControl()
+      SetDefaultValues()
       PopulateProofOfIncome()
       ' Gives every control still without a Tag its Name, so each broken rule raised by Verify
       ' carries a control key.
