@@ -282,7 +282,7 @@ Partial Public Class frmAddInfantInfo
                         End If
                     End If
 
-                    If (Not mParticipant.Certification Is Nothing) OrElse mParticipant.Certification.HasVocDocument Then
+                    If (mParticipant.Certification Is Nothing) OrElse (Not mParticipant.Certification.HasVocDocument) Then
                         ' A foster-care infant is excused from birth weight entry.
                         If Not chkInfantInFosterCare.Checked Then
                             If umeBirthWeightLbs.Text.Trim() = String.Empty Then
@@ -471,6 +471,11 @@ Partial Public Class frmAddInfantInfo
             ' The exception goes to HandleException with the form caption and is not rethrown
             ' here. Only the verification exception leaves this method.
             HandleException(exp, Me.Text)
+            mBrokenRules.Add( _
+                LevelTypeEnum.Error, _
+                exp.Message, _
+                String.Empty, _
+                String.Empty)
         Finally
             ' Reset on every pass, so the reduced "newly adding infant" check set applies to one
             ' call only. Any later call runs the full required-entry checks.
