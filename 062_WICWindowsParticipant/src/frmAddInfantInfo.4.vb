@@ -54,6 +54,8 @@ Partial Public Class frmAddInfantInfo
                             Exit For
                         End If
                     Next
+                Else
+                    mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, "The selected participant has no child record.", "", "LinkedParticipant")
                 End If
 
                 If mBrokenRules.Count() = 0 Then
