@@ -498,6 +498,9 @@ Partial Public Class frmAddInfantInfo
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
+            If mDlgLinkedParticipant IsNot Nothing Then
+                mDlgLinkedParticipant.Dispose()
+            End If
             mDlgLinkedParticipant = Nothing
             mFlag = False
             Me.Cursor = Cursors.Default
@@ -604,10 +607,10 @@ Partial Public Class frmAddInfantInfo
     Private Sub uccDateofSupplementalFeeding_AfterDropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles uccDateOfSupplementalFeeding.AfterDropDown
         Try
             ' Only an empty date is filled, and only when the business rule asks for it. The value
-            ' is the date of birth of mParticipant's member, and any exception here is swallowed.
+            ' is the infant's date of birth (GetDateOfBirth), and any exception here is swallowed.
             If uccDateOfSupplementalFeeding.Value Is DBNull.Value _
                And LocalCache.BusinessRules.GetSetStartDateToDOB() Then
-                uccDateOfSupplementalFeeding.Value = CDate(Format(mParticipant.Member.DateOfBirth, DateFormat))
+                uccDateOfSupplementalFeeding.Value = CDate(Format(GetDateOfBirth(), DateFormat))
             End If
         Catch ex As Exception
         End Try
@@ -618,7 +621,7 @@ Partial Public Class frmAddInfantInfo
         Try
             If uccBreastfeedingBeganDate.Value Is DBNull.Value _
             And LocalCache.BusinessRules.GetSetStartDateToDOB() Then
-                uccBreastfeedingBeganDate.Value = CDate(Format(mParticipant.Member.DateOfBirth, DateFormat))
+                uccBreastfeedingBeganDate.Value = CDate(Format(GetDateOfBirth(), DateFormat))
             End If
         Catch ex As Exception
             ' Do nothing, since the error was thrown from the calendar combo, 
