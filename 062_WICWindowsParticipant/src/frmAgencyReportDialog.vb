@@ -491,6 +491,8 @@ Public Class frmAgencyReportDialog
 
                 Case CentralAdminReportTypeEnum.ctWicReferral
 
+                    Me.Text = WicReferralReportTitle
+
             End Select
 
         Catch ex As Exception
@@ -571,6 +573,8 @@ Public Class frmAgencyReportDialog
                     ' must pick at least one for Verify to pass.
                     .SelectedIndex = -1
                 End With
+            Else
+                Me.lstServiceSites.DataSource = Nothing
             End If
         Catch ex As Exception
             Throw ex
