@@ -373,10 +373,10 @@ Public Class frmBreastpumpIssuanceReportDialog
                 ' Keeps only "BF" class, "P" sub-class rows whose use is "M" or "S" and whose
                 ' type is "M" or "E". The issuance and counselor reports use the same test.
                 If lobjBreastpumpLoanedLocation.ProductClass = "BF" And lobjBreastpumpLoanedLocation.ProductSubClass = "P" AndAlso (lobjBreastpumpLoanedLocation.ProductSubClassUse = "M" Or lobjBreastpumpLoanedLocation.ProductSubClassUse = "S") AndAlso (lobjBreastpumpLoanedLocation.ProductSubClassType = "M" Or lobjBreastpumpLoanedLocation.ProductSubClassType = "E") Then
-                    ' Every kept row gets the same descriptions, taken from the combo text
-                    ' rather than from the row's own codes.
-                    lobjBreastpumpLoanedLocation.ProductSubClassUseDesc = Me.cboSubClassUse.Text.Trim
-                    lobjBreastpumpLoanedLocation.ProductSubClassTypeDesc = Me.cboSubClassType.Text.Trim
+                    ' Each kept row gets the descriptions that match its own use and type codes
+                    ' in the dictionary lists the combos are loaded from.
+                    lobjBreastpumpLoanedLocation.ProductSubClassUseDesc = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.BreastPumpSetType, lobjBreastpumpLoanedLocation.ProductSubClassUse)
+                    lobjBreastpumpLoanedLocation.ProductSubClassTypeDesc = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.BreastPumpBrandType, lobjBreastpumpLoanedLocation.ProductSubClassType)
                     lobjBreastpumpLoanedLocations.Add(lobjBreastpumpLoanedLocation)
                 End If
             Next
@@ -723,7 +723,7 @@ Public Class frmBreastpumpIssuanceReportDialog
                         End If
                         If (Not Me.uccToDate.Value Is System.DBNull.Value And Me.uccToDate.Enabled()) Then
                             If (Me.uccToDate.Value > Date.Today) Then
-                                lobjRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, lRm.GetString(10005D), String.Empty, Me.lblFrom.Text)
+                                lobjRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, lRm.GetString(10005D), String.Empty, Me.uccToDate.Tag)
                             End If
                         End If
                     Case Else
