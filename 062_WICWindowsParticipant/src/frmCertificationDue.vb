@@ -216,8 +216,8 @@ Public Class frmCertificationDue
 
     End Sub
     ''' <summary>
-    ''' Errors here are reported by HandleException and not rethrown. btnOK_Click still closes the
-    ''' dialog with OK after a failed summary.
+    ''' Errors here are rethrown to btnOK_Click, which reports them and leaves the dialog open
+    ''' after a failed summary.
     ''' </summary>
     Private Sub GenerateCertificationDueSummary(ByVal reportData As dsCertificationDue)
         Try
@@ -265,7 +265,7 @@ Public Class frmCertificationDue
             End If
 
         Catch ex As Exception
-            HandleException(ex, Me.Text)
+            Throw
         End Try
     End Sub
 
