@@ -359,6 +359,7 @@ Public Class frmCheckDetails
         Dim frmFL As New frmFoodList
         frmFL.FoodinstrumentId = mSelectedCheck.FoodInstrumentID
         frmFL.ShowDialog()
+        frmFL.Dispose()
 
     End Sub
 
