@@ -122,8 +122,8 @@ Public Class frmClinicReportDialog
                 End If
             End If
 
-            ' Both generators catch their own exceptions, so a failed report still reaches this
-            ' line and closes the dialog with OK.
+            ' Both generators pass their exceptions on, so a failed report never reaches this
+            ' line and the dialog stays open.
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             HandleException(ex, Me.Text)
@@ -315,7 +315,7 @@ Public Class frmClinicReportDialog
                     False)
             End If
         Catch ex As Exception
-            HandleException(ex, Me.Text)
+            Throw
         Finally
             re = Nothing
             ps = Nothing
@@ -386,7 +386,7 @@ Public Class frmClinicReportDialog
             End If
 
         Catch ex As Exception
-            HandleException(ex, Me.Text)
+            Throw
         Finally
             rp = Nothing
             ps = Nothing
