@@ -20,6 +20,7 @@ Public Class frmComparePotentialDuplicateParticipants
     Private mClinics As New Collections.Generic.Dictionary(Of String, String)
     Public DuplicatedKey As String = ""
     Private mPercentMatch As Integer = 0
+    Private mActivateDeclined As Boolean = False
 
     Public Sub New(ByVal statewicid1 As String, ByVal statewicid2 As String, ByVal icn As Icon, ByVal fromStateOffice As Boolean)
         MyBase.New()
@@ -197,8 +198,10 @@ Public Class frmComparePotentialDuplicateParticipants
                 Select Case True
                     Case rbActive1.Checked
                         ActivateDeactivate(mstatewicid1, mstatewicid2)
+                        If mActivateDeclined Then Exit Sub
                     Case rbActive2.Checked
                         ActivateDeactivate(mstatewicid2, mstatewicid1)
+                        If mActivateDeclined Then Exit Sub
                     Case rbNotDupes.Checked
                         Dim Msg As String = "Are you sure these participants are not duplicates?"
                         Dim result As MsgBoxResult = MsgBox(Msg, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, Me.Text)
@@ -270,6 +273,7 @@ Public Class frmComparePotentialDuplicateParticipants
         Msg = Msg.Replace("<StateWICID1>", ActiveStateWicID)
         Msg = Msg.Replace("<StateWICID2>", DeactivateStateWicID)
         Dim result As MsgBoxResult = MsgBox(Msg, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, Me.Text)
+        mActivateDeclined = (result <> MsgBoxResult.Yes)
         If result <> MsgBoxResult.Yes Then
             Exit Sub
         End If
