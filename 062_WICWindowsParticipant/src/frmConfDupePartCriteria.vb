@@ -118,9 +118,13 @@ Public Class frmConfDupePartCriteria
             Me.mDataHasChanged AndAlso _
             Me.AskSaveChanges(WIC.Common.ResourceManager.GetString(10640D), Me.Text) = System.Windows.Forms.DialogResult.Yes Then
             Me.Cursor = Cursors.WaitCursor
-
-            Call SaveChanges()
-            Me.Cursor = Cursors.Default
+            Try
+                Call SaveChanges()
+            Catch ex As Exception
+                Me.HandleException(ex, Me.Text)
+            Finally
+                Me.Cursor = Cursors.Default
+            End Try
         End If
 #End Region
     End Sub
@@ -334,6 +338,8 @@ Public Class frmConfDupePartCriteria
             For Each DR As WIC.Participant.dsDuplicateParticipantConfiguration.dtDuplicateParticipantConfigurationRow In mDS.Tables(0).Rows
                 DR.IncludeInDisplay = IncludeInDisplay
             Next
+            ResetCellsEnabledDisabled()
+            mDataHasChanged = True
         Catch ex As Exception
             HandleException(ex, Me.Text)
         End Try
