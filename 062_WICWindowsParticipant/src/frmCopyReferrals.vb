@@ -11,6 +11,7 @@ Public Class frmCopyReferrals
 
     Private mParticipant As WIC.Participant.Participant
     Private mReferralContactListItems As WIC.Participant.ReferralContactListItems
+    Private mSavedDates As New ArrayList
 
     #End Region
 
@@ -61,6 +62,7 @@ Public Class frmCopyReferrals
             Dim lContainsAtLeastOne As Boolean
             Dim lCopyReferrals As WIC.Participant.ReferralContactListItems
             Dim lDates As New ArrayList
+            Dim lAddedItems As New ArrayList
             Dim lReferralContacts As WIC.Participant.ReferralContactListItems
             Dim lReferralContactListItem As WIC.Participant.ReferralContactListItem
 
@@ -91,7 +93,7 @@ Public Class frmCopyReferrals
                             .StateWicId = mParticipant.StateWicId
                             ' The bound item itself, not a copy, is reassigned to this participant
                             ' and added to its list.
-                            mParticipant.ReferralContactListItems.Add(lGridRow.DataBoundItem)
+                            lAddedItems.Add(lGridRow.DataBoundItem)
                             lCopyReferrals.Add(lGridRow.DataBoundItem)
                             lContainsAtLeastOne = True
                         End With
@@ -119,7 +121,14 @@ Public Class frmCopyReferrals
 
                     ' Only dates with a checked row are saved, so own referrals on other dates are
                     ' left out.
-                    WIC.ServiceAgents.Instance.ParticipantServicesAgent().SaveReferralContacts(lCopyReferrals.Search(lFilters))
+                    If Not mSavedDates.Contains(lDate) Then
+                        WIC.ServiceAgents.Instance.ParticipantServicesAgent().SaveReferralContacts(lCopyReferrals.Search(lFilters))
+                        mSavedDates.Add(lDate)
+                    End If
+                Next
+
+                For Each lItem As Object In lAddedItems
+                    mParticipant.ReferralContactListItems.Add(lItem)
                 Next
 
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
