@@ -569,6 +569,7 @@ Public Class frmDietIntakeContact
         Dim mDietRecommendation As DietRecommendation
         Dim mBrokenRule As DRALENIA.BPDS.Rule
         Dim mDataRow As DataRow
+        Dim mNewDietRecommendations As New System.Collections.Generic.List(Of DietRecommendation)
 
         ' A fresh contact is built on each OK, so a retry after a failed check does not carry
         ' responses from the earlier attempt.
@@ -655,8 +656,8 @@ Public Class frmDietIntakeContact
                 mDietRecommendation.RecommendedAmount = mDataRow.Item(RecommendedColumnName)
                 mDietRecommendation.DiRecommendationID = CInt(mDataRow.Item(RecommendationColumnHeading))
                 ' In add mode the caller must assign DietRecommendations before OK. Each row is
-                ' appended to it, and the list is then handed to the participant.
-                DietRecommendations.Add(mDietRecommendation)
+                ' appended to it once the save succeeds, and the list is handed to the participant.
+                mNewDietRecommendations.Add(mDietRecommendation)
             Next
             If Not DietRecommendations Is Nothing Then
                 Me.Participant.DietRecommendations = DietRecommendations
@@ -678,6 +679,10 @@ Public Class frmDietIntakeContact
             End With
 
             mDietIntakeContact = ServiceAgents.Instance.ParticipantServicesAgent.SaveDietIntake(mDietIntakeContact)
+
+            For Each mDietRecommendation In mNewDietRecommendations
+                DietRecommendations.Add(mDietRecommendation)
+            Next
 
             'Add the current staff and task to the list of staff tasks. 
             If mParticipant.CertHistoryControl.CertHistoryType Is Nothing Then 'there is no current cert
@@ -845,6 +850,7 @@ Public Class frmDietIntakeContact
             VerifyContactDate()
             dgDietIntakeResponse.Focus()
         Catch ex As Exception
+            e.Cancel = True
             HandleException(ex, Me.Text)
         End Try
 
