@@ -115,6 +115,9 @@ Public Class frmDisplayBenefitImage
                     NewLoc = FormSize - NewSize
                 End If
             End If
+            If NewLoc > 0 Then
+                NewLoc = 0
+            End If
             NewLocation = CInt(NewLoc)
         End If
 
@@ -176,6 +179,7 @@ Public Class frmDisplayBenefitImage
         'remove the control that was overlaying the zoom/pan picture box 
         Me.Controls.Remove(oPB)
         oPB.Dispose()
+        bm.Dispose()
     End Sub
 
     Public Function VerifyMaxSize(ByRef NewWidth As Integer, ByRef NewHeight As Integer) As Boolean
@@ -231,8 +235,8 @@ Public Class frmDisplayBenefitImage
                     ' Arrow keys move a tenth of the bar's Maximum. They are clamped because
                     ' setting an out-of-range Value throws.
                     Dim newVal As Integer = CInt(HScrollBar1.Value + (HScrollBar1.Maximum / 10))
-                    If newVal > HScrollBar1.Maximum Then
-                        newVal = HScrollBar1.Maximum
+                    If newVal > HScrollBar1.Maximum - HScrollBar1.LargeChange + 1 Then
+                        newVal = HScrollBar1.Maximum - HScrollBar1.LargeChange + 1
                     End If
                     HScrollBar1.Value = newVal
                 Case Keys.Left
@@ -243,8 +247,8 @@ Public Class frmDisplayBenefitImage
                     HScrollBar1.Value = newVal
                 Case Keys.Down
                     Dim newVal As Integer = CInt(VScrollBar1.Value + (VScrollBar1.Maximum / 10))
-                    If newVal > VScrollBar1.Maximum Then
-                        newVal = VScrollBar1.Maximum
+                    If newVal > VScrollBar1.Maximum - VScrollBar1.LargeChange + 1 Then
+                        newVal = VScrollBar1.Maximum - VScrollBar1.LargeChange + 1
                     End If
                     VScrollBar1.Value = newVal
                 Case Keys.Up
