@@ -285,6 +285,9 @@ Partial Public Class frmEBTCaptureCardESignature
 
             ' A new controller replaces the previous one on every capture, so mSDC is never
             ' Nothing in the Finally below.
+            If Not mSDC Is Nothing AndAlso mSDC.IsOpen Then
+                mSDC.CloseDevice()
+            End If
             mSDC = New SignatureDeviceController
             mSDC.ShowLCDWindow = True
             mSDC.OpenDevice()
