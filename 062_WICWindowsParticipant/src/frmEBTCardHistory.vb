@@ -68,7 +68,7 @@ Public Class frmEBTCardHistory
             ' Here sender is this form, and the call is resolved late-bound on it.
             sender.HandleException(ex, Me.Text)
             Me.Close()
-            Me.Dispose()
+            If Not Me.Modal Then Me.Dispose()
         Finally
             Me.Cursor = Cursors.Default
         End Try
