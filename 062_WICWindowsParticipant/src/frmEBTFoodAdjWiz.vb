@@ -330,7 +330,9 @@ Public Class frmEBTFoodAdjWiz
             issuanceNumber = fiItem.SerialNumber
 
             'Good one
-            foodsets = dicFoodsets.Item(issuanceNumber)
+            If Not dicFoodsets.TryGetValue(issuanceNumber, foodsets) Then
+                Continue For
+            End If
             For Each foodset In foodsets
                 'Add script item row record
                 scriptitem = newDs.ScriptItems.NewScriptItemsRow()
@@ -644,7 +646,7 @@ Public Class frmEBTFoodAdjWiz
                                 ' must be due to FIs have already been redeemed (ex from a food adj action and no signature)
                                 'When this occurs, FIS have already been redeemed.
                                 ' We must find the redemption data and void those
-                                If (ebtBalance.CurrentIssuance Is Nothing OrElse ebtBalance.CurrentIssuance.Rows.Count = 0) And (fiSets.Count > 0) Then
+                                If (ebtBalance.CurrentIssuance Is Nothing OrElse ebtBalance.CurrentIssuance.Rows.Count = 0) AndAlso (fiSets.Count > 0) Then
                                     'Must have FI Set ID to get redemptions
                                     serviceRedemptions = ServiceAgents.Instance.FoodInstrumentServiceAgent.GetServiceSiteRedemptionsByFoodInstrumentSetId(CStr(fiSets(0).FoodInstrumentSetID))
                                     If serviceRedemptions.Count > 0 Then
@@ -730,14 +732,14 @@ Public Class frmEBTFoodAdjWiz
                                                                 qtyRedeem += Convert.ToDouble(detail.ItemQuantity)
                                                             End If
                                                         Next
-                                                        ' Only the first script item that has details
-                                                        ' decides the row. If the type 3 total or the type 2
+                                                        ' The first script item whose totals match clears
+                                                        ' the row. If the type 3 total or the type 2
                                                         ' total equals InitialQuantity minus Remaining (both
-                                                        ' rounded to 2 places), the row passes. If neither
-                                                        ' matches, found stays True and the void is blocked.
+                                                        ' rounded to 2 places), the row passes. If no script
+                                                        ' item matches, found stays True and the void is blocked.
                                                         If Math.Round(qty, 2) <> Math.Round((ci.InitialQuantity - ci.Remaining), 2) AndAlso Math.Round(qtyRedeem, 2) <> Math.Round((ci.InitialQuantity - ci.Remaining), 2) Then
-                                                            'break with error message
-                                                            Exit For
+                                                            'check the next script item
+                                                            Continue For
                                                         Else
                                                             'false error
                                                             found = False
@@ -781,6 +783,7 @@ Public Class frmEBTFoodAdjWiz
 
                                 Dim cp As Windows.FoodInstruments.CheckProcess
                                 cp = New Windows.FoodInstruments.CheckProcess(mClinicID, mAgencyID)
+                                Dim hostVoided As Boolean = False
 
                                 ' userCancel is the only exit. It becomes True on confirmed
                                 ' success or when staff answer No to retrying. Both script
@@ -792,12 +795,15 @@ Public Class frmEBTFoodAdjWiz
                                     'Void current and future issuance that is still with state
                                     voidCurrentNotQualatia = GetCurrentFIItemsNotInQUALATIA(fiSets, dsQUALATIACurrentIssFi)
 
-                                    Dim returnCode As WIC.Common.Utilities.EBTIssuanceReturnCode = cp.SendEBTVoid(mParticipant.Member.ClinicId, _
-                                        mParticipant.Household.HouseholdId, _
-                                        dsQUALATIACurrentIssFi, _
-                                        dsQUALATIAFutureIssFi, _
-                                        mParticipant.StateWicId, _
-                                        "", True, True, 3, False)
+                                    Dim returnCode As WIC.Common.Utilities.EBTIssuanceReturnCode = WIC.Common.Utilities.EBTIssuanceReturnCode.Succeeded
+                                    If Not hostVoided Then
+                                        returnCode = cp.SendEBTVoid(mParticipant.Member.ClinicId, _
+                                            mParticipant.Household.HouseholdId, _
+                                            dsQUALATIACurrentIssFi, _
+                                            dsQUALATIAFutureIssFi, _
+                                            mParticipant.StateWicId, _
+                                            "", True, True, 3, False)
+                                    End If
                                     ' For a return code other than the two named failures, the
                                     ' message keeps only this first line before the retry
                                     ' question.
@@ -815,17 +821,18 @@ Public Class frmEBTFoodAdjWiz
                                                 returnCode = cp.VoidCurrentFIItemsNotInQUALATIA(voidCurrentNotQualatia, mParticipant.Household.HouseholdId)
                                             End If
                                             'Void any service site redemptions
-                                            If serviceRedemptions.Count > 0 Then
+                                            If serviceRedemptions.Count > 0 AndAlso Not hostVoided Then
                                                 ' Redemptions are voided and returned before the
                                                 ' local-void result is checked. Any exception here
                                                 ' goes to the outer handler.
                                                 VoidServiceSiteRedemptions(serviceRedemptions)
                                             End If
+                                            hostVoided = True
 
                                             ' returnCode may have been overwritten by the local
                                             ' void above. The success message and the exit from
                                             ' the loop depend on that second result. Otherwise the
-                                            ' prompt below offers to resend the whole host void.
+                                            ' prompt below offers to retry the local void.
                                             If returnCode = WIC.Common.Utilities.EBTIssuanceReturnCode.Succeeded Then
                                                 MsgBox("Current and future benefits were successfully voided." & ControlChars.NewLine & _
                                                 "Direct shipped benefits with a paid date were not voided." & ControlChars.NewLine & _
@@ -929,6 +936,9 @@ Public Class frmEBTFoodAdjWiz
             Dim dtFIItems As DataTable = New DataTable
             dtFIItems.Columns.Add("FoodInstrumentSetId", GetType(String))
             dtFIItems.Columns.Add("FoodInstrumentId", GetType(String))
+            If fiSets Is Nothing Then
+                Return dtFIItems
+            End If
             Dim crossRef As EBTIssuanceCrossRef
             'If any current fi not in qualatia void first
             For Each fiSet As FoodInstrumentSet In fiSets
@@ -964,8 +974,8 @@ Public Class frmEBTFoodAdjWiz
             Next
             Return dtFIItems
         Catch exp As Exception
-            ' Any failure returns Nothing rather than a table.
-            Return Nothing
+            ' Any failure is passed on to the caller.
+            Throw
         End Try
     End Function
 
