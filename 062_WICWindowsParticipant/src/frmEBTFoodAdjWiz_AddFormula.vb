@@ -183,7 +183,7 @@ Public Class frmEBTFoodAdjWiz_AddFormula
             Dim ResMgr As New ResourceManager
             Me.Icon = ResMgr.GetIcon(4128)
             ' In prescription mode the row is prefilled, so the button starts enabled. Otherwise
-            ' it stays off until the timer sees a cell with cans.
+            ' it stays off until the timer or a header double-click finds a cell with cans.
             btnSendEbtData.Enabled = mbFromRx
         Catch ex As Exception
             mException = ex
@@ -198,7 +198,13 @@ Public Class frmEBTFoodAdjWiz_AddFormula
 
 
     Private Sub btnSendEbtData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendEbtData.Click
+        Dim savedFoodSets As WIC.FoodInstruments.EBTFoodSets = Nothing
         Try
+            Dim copies As New WIC.FoodInstruments.EBTFoodSets
+            For Each oSet As WIC.FoodInstruments.EBTFoodSet In mPartFoodSets
+                copies.Add(oSet.Copy)
+            Next
+            savedFoodSets = copies
             clsRX = New clsAlterPrescription(mParticipant.StateWicId)
             Dim tmpEbtFoodSets As New WIC.FoodInstruments.EBTFoodSets
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -265,7 +271,8 @@ Public Class frmEBTFoodAdjWiz_AddFormula
             ' the card. A later period sends issued plus added, because its old benefits are
             ' voided and reissued: 4 issued and 2 added gives a row of 6.
             For Each Benefit As clsBenefit In mList
-                If Benefit.Additional_Cans > 0 Then
+                If Benefit.Additional_Cans > 0 OrElse (Not Benefit.Current AndAlso mlstLDTUThatNeedToBeReissued.Contains(Benefit.LastDateToUse) _
+                    AndAlso Benefit.Foodset(0).DELIVERYSYSTEMTYPE = WIC.Common.Enums.DeliverySystemType.EBT) Then
                     If Not lstLDTU.Contains(Benefit.LastDateToUse) Then lstLDTU.Add(Benefit.LastDateToUse)
                     If Benefit.Current Then
                         Dim oFoodset As WIC.FoodInstruments.EBTFoodSet = Benefit.Foodset(0)
@@ -310,6 +317,7 @@ Public Class frmEBTFoodAdjWiz_AddFormula
             ' When no row has added cans, nothing is sent, the prescription is not saved, and the
             ' form stays open.
             If lstLDTU.Count = 0 Then
+                mPartFoodSets = savedFoodSets
                 Exit Sub
             End If
             Dim issuanceList As New FoodInstrumentIssuanceList
@@ -372,9 +380,9 @@ Public Class frmEBTFoodAdjWiz_AddFormula
                     End If
                 End Using
             End If
-            ' Voiding runs only after any issuance above succeeded. A failed void only clears bOK:
-            ' the later saves are skipped, but the prescription save below still runs and the
-            ' dialog still closes with OK.
+            ' Voiding runs only after any issuance above succeeded. A failed void is reported, the
+            ' later saves and the prescription save are skipped, and the dialog closes with
+            ' Cancel.
             If bOK AndAlso mdsVoidFutureScriptItems.ScriptItems.Count > 0 Then
                 Dim checkProcess As New WIC.Windows.FoodInstruments.CheckProcess(mClinicID, mAgencyID)
                 Dim ebtrtncode As WIC.Common.Utilities.EBTIssuanceReturnCode = checkProcess.SendEBTVoid(mParticipant.Member.ClinicId, mParticipant.Household.HouseholdId, _
@@ -382,6 +390,11 @@ Public Class frmEBTFoodAdjWiz_AddFormula
                                   "0", False, False, 2, False)
                 If ebtrtncode <> WIC.Common.Utilities.EBTIssuanceReturnCode.Successful Then
                     bOK = False
+                    MsgBox("Voiding the existing benefits failed.  The new prescription was not saved.", , Me.Text)
+                    btnSendEbtData.Enabled = False
+                    Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                    Me.Close()
+                    Exit Sub
                 End If
             End If
             If bOK AndAlso tmpEbtFoodSets.Count > 0 Then
@@ -415,6 +428,7 @@ Public Class frmEBTFoodAdjWiz_AddFormula
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
+            If savedFoodSets IsNot Nothing Then mPartFoodSets = savedFoodSets
             HandleException(ex, Me.Text)
         Finally
             Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -542,6 +556,7 @@ Public Class frmEBTFoodAdjWiz_AddFormula
                     Benefit.Additional_Cans = Benefit.Cans_Available
                 Next
                 dgv.Refresh()
+                btnSendEbtData.Enabled = RowSelected()
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
@@ -760,7 +775,7 @@ Public Class frmEBTFoodAdjWiz_AddFormula
         bene.CatSubCat = fd.FoodCategoryCd & fd.FoodSubcategoryCd
         bene.dgv = dgv
         bene.LastDateToUse = mCurrentFoodSet.LASTUSEDATE
-        bene.FoodItemId = mCurrentFoodSet.FOODITEMID
+        bene.FoodItemId = fi.FoodItemId
         bene.Foodset.Add(eBT)
         ' Prefills the prescribed quantity, capped at what is available: 9 prescribed with 7
         ' available gives 7.
@@ -805,12 +820,12 @@ Public Class frmEBTFoodAdjWiz_AddFormula
             Benefit.FoodItemId = foodSet.FOODITEMID
             Benefit.Foodset.Add(foodSet)
             ' Sets with the same period text and category/subcategory fold into one row. Their
-            ' quantities add up, and available is recomputed from the unadjusted MaximumQty.
+            ' quantities add up, and available is recomputed from the adjusted maximum.
             For Each oBen As clsBenefit In mList
                 If oBen.Benefit_Period = Benefit.Benefit_Period AndAlso oBen.CatSubCat = Benefit.CatSubCat Then
                     'Add the cans issued to the other entry and get remaining available cans
                     oBen.Cans_Issued += foodSet.ITEMQUANTITY
-                    oBen.Init_Cans_Available = FoodCalc.Results.MaximumQty - oBen.Cans_Issued
+                    oBen.Init_Cans_Available = AdjustedMaxQty - oBen.Cans_Issued
                     Benefit = Nothing
                     Exit For
                 End If
