@@ -299,6 +299,7 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
+        Dim ReplacementItemWiz As frmEBTFoodAdjWiz_ReplacementFood = Nothing
         Try
 
             ' With no amounts changed, OK closes with OK and saves nothing.
@@ -308,7 +309,7 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
                 ' filled here.
                 GetRemoveDatasets()
 
-                Dim ReplacementItemWiz As New frmEBTFoodAdjWiz_ReplacementFood(Me.mParticipant, Me.mFoodCategoryID)
+                ReplacementItemWiz = New frmEBTFoodAdjWiz_ReplacementFood(Me.mParticipant, Me.mFoodCategoryID)
                 If ReplacementItemWiz.Exception IsNot Nothing Then
                     Throw ReplacementItemWiz.Exception
                 End If
@@ -347,6 +348,9 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
+            If ReplacementItemWiz IsNot Nothing Then
+                ReplacementItemWiz.Dispose()
+            End If
             Me.Cursor = Cursors.Default
         End Try
 
@@ -481,7 +485,7 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
                             tmpInBaseCatUnits = b.FoodCalculator.ConvertFromItemUnitsToCategoryUnits(tmpInBaseCatUnits, b.FoodItemID)
                             mdicNewFood_LDTU.Item(fs.LASTUSEDATE).BaseQtyAvail += tmpInBaseCatUnits
 
-                            tmpQtyTillNow = tmpQtyTillNow - tmpOriginalEBTQty
+                            tmpQtyTillNow = tmpQtyTillNow - tmpOriginalEBTQty / If(fs.FOODCATEGORYCD = "19", 100, 1)
 
                         End If
                         ' Stops scanning current rows once the amount is fully allocated. The
@@ -573,7 +577,7 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
                             End If
                             mdsCurrentScriptItems.ScriptItems.AddScriptItemsRow(sir)
 
-                            tmpQtyTillNow = tmpQtyTillNow - tmpOriginalEBTQty
+                            tmpQtyTillNow = tmpQtyTillNow - tmpOriginalEBTQty / If(fs.FOODCATEGORYCD = "19", 100, 1)
 
                         End If
                         If tmpQtyTillNow = 0 Then
@@ -729,6 +733,13 @@ Public Class frmEBTFoodAdjWiz_ChangeFoodIssued
         End Try
 
         Dim Void_return_code As WIC.Common.Utilities.EBTIssuanceReturnCode = checkProcess.SendEBTVoid(mParticipant.Member.ClinicId, mParticipant.Household.HouseholdId, mdsCurrentScriptItems, mdsFutureScriptItems, mParticipant.StateWicId, 0, False, False, WIC.Common.Utilities.EBTVoidReplacementType.FoodItemChangeVoid, False)
+        If Void_return_code <> WIC.Common.Utilities.EBTIssuanceReturnCode.Success Then
+            ' The new benefits are already on the card, so the dialog closes rather than let OK send
+            ' them again.
+            btnOK.Enabled = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+            Throw New Exception("The new benefits were issued, but the original benefits could not be voided.")
+        End If
         MsgBox("Food was changed successfully.", MsgBoxStyle.OkOnly, Me.Text)
 
         ' Prescription errors are caught here so a successful issuance and void are not reported
