@@ -170,7 +170,7 @@ Public Class frmEBTFoodAdjWiz_FoodCategory
             'Proceed to next step.
             Select Case SelectedFoodCat
                 Case WIC.Common.Enums.BaseFoodCategory.Formula
-                    Dim frmEBTFoodAdjWiz_FormulaReplaceStart As New frmEBTFoodAdjWiz_FormulaReplaceStart(mParticipant)
+                    Using frmEBTFoodAdjWiz_FormulaReplaceStart As New frmEBTFoodAdjWiz_FormulaReplaceStart(mParticipant)
                     ' The next step reports errors through its Exception property, so it is
                     ' checked both after construction and after the dialog closes.
                     If frmEBTFoodAdjWiz_FormulaReplaceStart.Exception IsNot Nothing Then
@@ -183,10 +183,10 @@ Public Class frmEBTFoodAdjWiz_FoodCategory
                     ' Cancelling the next step leaves this dialog open so another category can be
                     ' chosen.
                     If frmEBTFoodAdjWiz_FormulaReplaceStart.DialogResult = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
-                    frmEBTFoodAdjWiz_FormulaReplaceStart.Dispose()
+                    End Using
 
                 Case Else
-                    Dim frmEBTFoodAdjWiz_ChangeFoodIssued As New frmEBTFoodAdjWiz_ChangeFoodIssued(mParticipant, CType(cboFoodCategory.SelectedValue, String), _
+                    Using frmEBTFoodAdjWiz_ChangeFoodIssued As New frmEBTFoodAdjWiz_ChangeFoodIssued(mParticipant, CType(cboFoodCategory.SelectedValue, String), _
                                                                                                    mEbtAccBalDataSet, mIssuanceNumbers)
                     If frmEBTFoodAdjWiz_ChangeFoodIssued.Exception IsNot Nothing Then
                         Throw frmEBTFoodAdjWiz_ChangeFoodIssued.Exception
@@ -204,7 +204,7 @@ Public Class frmEBTFoodAdjWiz_FoodCategory
                         If frmEBTFoodAdjWiz_ChangeFoodIssued.DialogResult = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                     End If
 
-                    frmEBTFoodAdjWiz_ChangeFoodIssued.Dispose()
+                    End Using
             End Select
             If pass Then
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
