@@ -107,6 +107,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplaceStart
                 If formulaWiz.Exception IsNot Nothing Then
                     ' if there was a problem then cause an error and 
                     ' drop into the exception section of the try catch
+                    formulaWiz.Dispose()
                     Throw formulaWiz.Exception
                 End If
 
@@ -114,6 +115,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplaceStart
 
                 ' check to see if an error has occurred in the wizard
                 If formulaWiz.Exception IsNot Nothing Then
+                    formulaWiz.Dispose()
                     Throw formulaWiz.Exception
                     ' if there was a problem then cause an error and 
                     ' drop into the exception section of the try catch
