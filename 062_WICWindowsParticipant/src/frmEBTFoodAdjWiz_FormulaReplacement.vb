@@ -267,7 +267,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
         Public Current As Boolean
         Public Sub New(ByVal cls As clsBenefit)
             FirstDateToUse = cls.FirstDateToUse
-            CansToRemove = cls.Cans_Available
+            CansToRemove = cls.Amount_Recovered + cls.Amount_Returned
 
             ' Shares the same list instance as the row.
             SourceChecks = cls.SourceChecks
@@ -586,6 +586,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
         Catch ex As Exception
             ' A cancel from the direct-ship dialog ends the save without a message.
             If ex.Message = "User Canceled" Then
+                btnSendEbtData.Enabled = True
             Else
                 HandleException(ex, Me.Text) '1046
             End If
@@ -715,6 +716,9 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
 
                 response = cp.SendEBTVoid(mParticipant.Member.ClinicId, mParticipant.Household.HouseholdId, mdsCurrentScriptItemsToRemove, mdsFutureScriptItemsToRemove, _
                             mParticipant.StateWicId, "0", False, False, 2, False)
+                If response <> EBTIssuanceReturnCode.Success Then
+                    Throw New Exception("Void of previous benefits failed.")
+                End If
 
             End If
             If mdsCurrentReturns.ScriptItems.Rows.Count > 0 Then
@@ -863,6 +867,9 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
         mdsCurrentScriptItemsToRemove = New dsQUALATIAScriptItem
         mdsFutureScriptItemsToRemove = New dsQUALATIAScriptItem
         mdsCurrentReturns = New dsQUALATIAScriptItem
+        mdicDSRemoved_LDTU.Clear()
+        mdicNewFood_LDTU.Clear()
+        mdicNewFood_FDTU.Clear()
 
         For Each clsb As clsBenefit In mList
             If clsb.Amount_Returned > 0 Then
@@ -873,7 +880,7 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
                 Dim amountLeftToReturn As Decimal = clsb.Amount_Returned
                 Dim lstIssuanceNumbers As New List(Of Int32)
                 For Each fs As EBTFoodSet In mPartFoodSets
-                    If clsb.LastDateToUse = fs.LASTUSEDATE AndAlso fs.FoodCatSubCat = clsb.CatSubCat Then
+                    If clsb.LastDateToUse = fs.LASTUSEDATE AndAlso fs.FoodCatSubCat = clsb.CatSubCat AndAlso mdsEBT_AccBal IsNot Nothing Then
                         For Each avl As dsEBTAccountBalance.CurrentRemainingBenefitsRow In mdsEBT_AccBal.CurrentRemainingBenefits
                             'Record scriptitem data for EBTIssuance and voiding
                             If CInt(avl.IssuanceNumber) = fs.EBTISSUANCENBR Then
@@ -1209,15 +1216,16 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
         Next newfood
         list.Add(fii)
         If list.HasDirectShipItems Then
-            Dim frm As New Windows.FoodInstruments.frmDirectShippedItems(list, False)
-            frm.ShowDialog()
-            Select Case frm.DialogResult
-                Case System.Windows.Forms.DialogResult.OK
-                    list = frm.FoodInstrumentIssuanceList
-                Case Else
-                    list.Clear() 'do not want to create any direct ship checks
-                    Throw New Exception("User Canceled")
-            End Select
+            Using frm As New Windows.FoodInstruments.frmDirectShippedItems(list, False)
+                frm.ShowDialog()
+                Select Case frm.DialogResult
+                    Case System.Windows.Forms.DialogResult.OK
+                        list = frm.FoodInstrumentIssuanceList
+                    Case Else
+                        list.Clear() 'do not want to create any direct ship checks
+                        Throw New Exception("User Canceled")
+                End Select
+            End Using
         End If
 
         Return list
