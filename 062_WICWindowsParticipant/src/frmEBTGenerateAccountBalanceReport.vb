@@ -204,7 +204,7 @@ Public Class frmEBTGenerateAccountBalanceReport
 
         For iRow = 0 To dv.Count - 1 'rows in curr or fut remaining balance dataset
 
-            dr = dv.Table.AsEnumerable.ElementAtOrDefault(iRow)
+            dr = dv.Item(iRow).Row
             ' Rows whose issuance number has no food sets are skipped.
             If dicFoodsets.Keys.Contains(dr.Item("IssuanceNumber")) Then
 
