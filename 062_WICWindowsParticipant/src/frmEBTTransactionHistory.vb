@@ -342,8 +342,7 @@ CheckErrors:
                 Throw New DRALENIA.BPDS.FormVerificationException(mRulesBroken)
             End If
             ClearHalo()
-            dgvTransactions.ClearSelection()
-            btnViewDetails.Enabled = False
+            btnViewDetails.Enabled = (Not IsNothing(dgvTransactions.CurrentRow))
         Catch ex As Exception
             HandleException(ex, Me.Text)
         End Try
