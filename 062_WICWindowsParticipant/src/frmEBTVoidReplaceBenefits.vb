@@ -155,11 +155,8 @@ Public Class frmEBTVoidReplaceBenefits
 
         rowIndex = 0
         For Each row As DataGridViewRow In Me.dgvHouseholdMembers.Rows
-            If Not (row.Cells("StateWicID").Value = authorizedRepText Or row.Cells("StateWicID").Value = altRep1Text Or _
-                        row.Cells("StateWicID").Value = altRep2Text) Then
-                If row.Cells("MbrName").Value = proxyName Then
-                    Exit For
-                End If
+            If row.Cells("MbrName").Value = proxyName Then
+                Exit For
             End If
             rowIndex += 1
         Next
@@ -494,7 +491,7 @@ Public Class frmEBTVoidReplaceBenefits
             For Each authorizedRepRow In Me.dgvHouseholdMembers.Rows
                 ' The alternate is assigned to the first row that qualifies, or else to the last
                 ' row in the grid.
-                If authorizedRepRow.Cells("MbrName").Value = authorizedRepText Or authorizedRepRow.Index = Me.dgvHouseholdMembers.RowCount - 1 Then
+                If authorizedRepRow.Cells("StateWicID").Value = authorizedRepText Or authorizedRepRow.Index = Me.dgvHouseholdMembers.RowCount - 1 Then
                     With authorizedRepRow
                         .Cells("Cardholder").Value = "A"
                         .Cells("CardNumber").Value = alternateCardNumber
