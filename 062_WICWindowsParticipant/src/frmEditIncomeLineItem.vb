@@ -152,11 +152,13 @@ Public Class frmEditIncomeLineItem
 
     Protected Overrides Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Cursor = Cursors.WaitCursor
+        Dim originalItem As IncomeItem = IncomeItem
+        Dim originalProofOfIncome As String = IncomeItem.ProofOfIncome
         Try
             ' Recalculates so myIncomeItem matches the controls at the moment of OK.
             Me.CalculateTotalAmountPerMonth()
             If cboProofOfIncome.SelectedValue IsNot Nothing Then
-                ' Set on IncomeItem before Verify, so it is kept even when Verify throws.
+                ' Set on IncomeItem before Verify; the original value is restored if Verify throws.
                 IncomeItem.ProofOfIncome = cboProofOfIncome.SelectedValue.ToString()
                 myIncomeItem.ProofOfIncome = cboProofOfIncome.SelectedValue.ToString()
             End If
@@ -166,6 +168,7 @@ Public Class frmEditIncomeLineItem
             IncomeItem = myIncomeItem
             Me.DialogResult = DialogResult.OK
         Catch ex As Exception
+            originalItem.ProofOfIncome = originalProofOfIncome
             MyBase.HandleException(ex, Me.Text)
         Finally
             Me.Cursor = Cursors.Default
