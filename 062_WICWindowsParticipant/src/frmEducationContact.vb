@@ -373,14 +373,14 @@ Public Class frmEducationContact
                                 Exit For
                             Else
                                 currentDate = contact.ContactDate
-                                ' Consecutive contacts with the same date are compared only once.
+                                ' Consecutive same-method contacts with the same date are compared only once.
                                 If Not currentDate.Equals(prevDate) Then
                                     If CDate(uccContactDate.Value) <= currentDate AndAlso contact.MethodCode = mContactMethod Then
                                         mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Field, "The date must be greater than the participant’s previous education contact on " & Format(currentDate, "MM/dd/yyyy") & ".", String.Empty, "ContactDate")
                                         Exit For
                                     End If
                                 End If
-                                prevDate = currentDate
+                                If contact.MethodCode = mContactMethod Then prevDate = currentDate
                             End If
                         Next
                     End If
@@ -677,10 +677,10 @@ Public Class frmEducationContact
         Try
             mFlag = True
             Verify()
-            mFlag = False
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
+            mFlag = False
             Me.Cursor = Cursors.Default
         End Try
     End Sub
