@@ -166,7 +166,7 @@ Partial Class frmExternalUpdateDiscrepancy
         '
         'lblMessage
         '
-        Me.lblMessage.Location = New System.Drawing.Point(8, 7)
+        Me.lblMessage.Location = New System.Drawing.Point(8, 16)
         Me.lblMessage.Name = "lblMessage"
         Me.lblMessage.Size = New System.Drawing.Size(264, 23)
         Me.lblMessage.TabIndex = 17
@@ -174,7 +174,7 @@ Partial Class frmExternalUpdateDiscrepancy
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(8, -17)
+        Me.Label1.Location = New System.Drawing.Point(8, 0)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(440, 23)
         Me.Label1.TabIndex = 16
