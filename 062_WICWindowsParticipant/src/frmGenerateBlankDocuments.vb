@@ -237,6 +237,12 @@ Public Class frmGenerateBlankDocuments
             ' Starts at one copy, matching the spinner's designer default of 1.
             umeNumberOfCopies.Text = 1
 
+            If Not mIsLanguageVisible Then
+                lblLanguage.Visible = False
+                cboLanguage.Visible = False
+                cboLanguage.Enabled = False
+            End If
+
             If cboLanguage.Enabled Then
                 LoadDoucmentLangauges()
 
