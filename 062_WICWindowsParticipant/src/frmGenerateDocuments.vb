@@ -191,9 +191,10 @@ Public Class frmGenerateDocuments
         Try
             frmGenerateAppointmentNotice.AppointmentNoticeReportType = WIC.Windows.Calendar.AppointmentNoticeReportTypeEnum.Missed
             frmGenerateAppointmentNotice.ShowDialog()
-            frmGenerateAppointmentNotice.Dispose()
         Catch ex As Exception
             Throw ex
+        Finally
+            frmGenerateAppointmentNotice.Dispose()
         End Try
     End Sub
 
@@ -407,7 +408,7 @@ Public Class frmGenerateDocuments
                             If startingPoint > 1 Then
                                 startingPoint = startingPoint - 1
                             Else
-                                startingPoint = startingPoint
+                                startingPoint = 0
 
                             End If
 
@@ -1159,7 +1160,7 @@ Public Class frmGenerateDocuments
                         If startingPoint > 1 Then
                             startingPoint = startingPoint - 1
                         Else
-                            startingPoint = startingPoint
+                            startingPoint = 0
 
                         End If
                         For i = 0 To startingPoint - 1
