@@ -134,12 +134,14 @@ Public Class frmGenerateDualParticipationFile
                 vFromDate = GetMonthStartDate(vReferenceYearMonth)
                 vToDate = GetMonthEndDate(CType(vFromDate, Date))
                 vOutputFileName = Me.txtOutputFileName.Text.Trim
-                ' DialogResult becomes OK only if this returns without an exception, including
-                ' the case where no records were found.
+                ' DialogResult becomes OK only if this returns without an exception and records
+                ' were found.
                 GenerateOutputFile(CType(vFromDate, Date), CType(vToDate, Date), vOutputFileName)
 
                 'change dialog.result to be OK so calling program knows to display success message 
-                DialogResult = DialogResult.OK
+                If mGenerateOutput Then
+                    DialogResult = DialogResult.OK
+                End If
 
             End If
 
@@ -240,7 +242,7 @@ Public Class frmGenerateDualParticipationFile
 
             If nudYear.Value <> mCurrentFiscalYear Then
                 vIncludePreviousQuarter = True
-            ElseIf cboMonth.SelectedValue < mFFYCurrentQtr Then
+            ElseIf nudQtr.Value < mCurrentQtrNo - 1 Then
                 vIncludePreviousQuarter = True
             End If
 
@@ -531,6 +533,7 @@ Public Class frmGenerateDualParticipationFile
                 SaveOutputFile(vDualParticipationFileItems, fromDate, toDate, filePath)
             Else
                 ' With no records, no file is created or overwritten.
+                mGenerateOutput = False
                 MsgBox(vResourceManager.GetString(10204D), vbExclamation + vbOKOnly, Me.Text)
             End If
 
@@ -550,11 +553,12 @@ Public Class frmGenerateDualParticipationFile
         Dim vRedemptionDatesString As New System.Text.StringBuilder
         Dim vCurrentStateWicID As String
         Dim vStateAgencyCodeString As String
+        Dim vStreamWriter As System.IO.StreamWriter = Nothing
 
         Try
 
             '==== Create a file Stream with a filename.
-            Dim vStreamWriter As New System.IO.StreamWriter(filePath)
+            vStreamWriter = New System.IO.StreamWriter(filePath)
 
             '==== Other variables that need to be declared
             Dim vPreviousStateWicID As String = ""
@@ -665,6 +669,9 @@ Public Class frmGenerateDualParticipationFile
             Throw New ApplicationException(ex.Message)
 
         Finally
+            If vStreamWriter IsNot Nothing Then
+                vStreamWriter.Close()
+            End If
         End Try
 
     End Sub
