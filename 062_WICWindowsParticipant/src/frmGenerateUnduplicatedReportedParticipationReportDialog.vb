@@ -300,6 +300,7 @@ Public Class frmGenerateUnduplicatedReportedParticipationReportDialog
                 Me.cboAgency.DisplayMember = "Name"
                 Me.cboAgency.ValueMember = "AgencyId"
             Else
+                Me.cboAgency.DataSource = Nothing
                 Me.cboAgency.Items.Clear()
             End If
 
