@@ -335,12 +335,9 @@ Partial Public Class frmGrowthGrid
                             withWeeksGestation = withWeeksGestation + (Participant.Child.DaysGestation / 7)
                         End If
                     Else
-                        ' default to within the plot limits
-                        withWeeksGestation = 50
-
-                        ' The point is still built at X = 50, and this message appears once for
-                        ' each measurement that reaches this case.
+                        ' No point is built, and this message appears once before the loop ends.
                         MsgBox("Since this record does not have the weeks gestation, we cannot plot the current data on the Length/Weeks grid.", MsgBoxStyle.Exclamation, "Missing Weeks Gestation")
+                        Exit For
                     End If
                     thePlotPoint.CoordinateX = withWeeksGestation
                     thePlotPoint.CoordinateY = thisAnthropContact.LengthInches + (thisAnthropContact.LengthEighths * 0.125)
@@ -356,7 +353,7 @@ Partial Public Class frmGrowthGrid
                         GetAgeDescription(thisAnthropContact.MeasurementDate, Participant.Member.DateOfBirth) & _
                         "  " & Format(thePlotPoint.CoordinateY, "#0.0 lbs").ToString.PadRight(13)
                     scatterChart = UcScatterChart2
-                ' Same X calculation and missing-gestation default as the length-for-weeks case.
+                ' Same X calculation and missing-gestation message as the length-for-weeks case.
                 Case Chart.ChartTypeEnum.ctPremiWeightGestation
                     Dim withWeeksGestation As Double
                     If IsNumeric(Participant.Child.WeeksGestation) Then
@@ -366,9 +363,8 @@ Partial Public Class frmGrowthGrid
                             withWeeksGestation = withWeeksGestation + (Participant.Child.DaysGestation / 7)
                         End If
                     Else
-                        ' default to within the plot limits
-                        withWeeksGestation = 50
                         MsgBox("Since this record does not have the weeks gestation, we cannot plot the current data on the Weight/Weeks grid.", MsgBoxStyle.Exclamation, "Missing Weeks Gestation")
+                        Exit For
                     End If
                     thePlotPoint.CoordinateX = withWeeksGestation
                     thePlotPoint.CoordinateY = thisAnthropContact.WeightPounds + (thisAnthropContact.WeightOunces * 0.0625)
