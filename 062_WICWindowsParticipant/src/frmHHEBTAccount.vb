@@ -31,9 +31,13 @@ Public Class frmHHEBTAccount
                 txtAddress.Text = .Address
                 txtCity.Text = GetLocalMunicipality()
                 txtCounty.Text = GetCounty()
-                ' Formats a nine-digit ZIP, so "123456789" becomes "12345-6789". CDbl throws on a
-                ' value that is not numeric, and the Catch below then ends the load.
-                txtZip.Text = CDbl(.Zip).ToString("#####-####")
+                ' Formats a nine-digit ZIP, so "123456789" becomes "12345-6789". Any other value
+                ' is shown as stored.
+                If .Zip.Trim.Length = 9 Then
+                    txtZip.Text = .Zip.Trim.Substring(0, 5) & "-" & .Zip.Trim.Substring(5)
+                Else
+                    txtZip.Text = .Zip
+                End If
                 txtState.Text = .State
                 ' Guards CDbl, which would throw on an empty telephone number.
                 If .Telephone1.Trim.Length > 0 Then
@@ -124,8 +128,9 @@ Public Class frmHHEBTAccount
     Private Sub btnCardHistory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCardHistory.Click
         Me.Cursor = Cursors.WaitCursor
         Try
-            Dim objEBTCardHistoryForm As New frmEBTCardHistory
-            objEBTCardHistoryForm.ShowDialog()
+            Using objEBTCardHistoryForm As New frmEBTCardHistory
+                objEBTCardHistoryForm.ShowDialog()
+            End Using
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
@@ -221,7 +226,7 @@ Public Class frmHHEBTAccount
 
         Try
             Dim strTmp As String = mEBTCardAccount.EBTCardPanNbr
-            strTmp = InputBox("Enter the PAN number to be assigned", strTmp).Trim()
+            strTmp = InputBox("Enter the PAN number to be assigned", DefaultResponse:=strTmp).Trim()
             ' PAN numbers are stored as 17 characters with leading zeros, so "12345" becomes
             ' "00000000000012345". An empty entry, including a cancelled InputBox, is left empty
             ' and nothing is saved.
@@ -262,6 +267,8 @@ Public Class frmHHEBTAccount
             mEBTCardAccount.Status = "T"
             mEBTCardAccount.StatusDate = Now
             ServiceAgents.Instance.ParticipantServicesAgent.SaveEBTCardAccount(mEBTCardAccount)
+            mEBTCardAccount = New WIC.Participant.EBTCardAccount
+            txtEBTPAN.Text = String.Empty
 
 
         Catch ex As Exception
