@@ -462,6 +462,7 @@ Public Class frmHHGuidedScript
     ''' Food Wizard.
     ''' </summary>
     Private Sub RemoveBenefits()
+        Dim workingHousehold As Household = Nothing
         Try
             Dim nextStep As String = EarliestMissedStep(ChangeHouseholdIdTypeEnum.RemoveBenefits)
             If nextStep <> "" Then
@@ -473,7 +474,6 @@ Public Class frmHHGuidedScript
                 MsgBox("You have already completed this step. Please use the Food Wizard to make any further adjustments.", MsgBoxStyle.OKOnly, Me.Text)
                 Exit Sub
             End If
-            Dim workingHousehold As Household
             workingHousehold = mParticipant.Household
             ' Work against the old household's EBT account. workingHousehold is restored after the
             ' void form closes, whatever its result.
@@ -521,6 +521,8 @@ Public Class frmHHGuidedScript
             End With
         Catch ex As Exception
             Throw ex
+        Finally
+            If Not workingHousehold Is Nothing Then mParticipant.Household = workingHousehold
         End Try
     End Sub
 
@@ -530,6 +532,7 @@ Public Class frmHHGuidedScript
     ''' again.
     ''' </summary>
     Private Sub RemoveCards()
+        Dim workingHousehold As Household = Nothing
         Try
             Dim nextStep As String = EarliestMissedStep(ChangeHouseholdIdTypeEnum.RemoveCards)
             If nextStep <> "" Then
@@ -537,7 +540,6 @@ Public Class frmHHGuidedScript
                 MsgBox(errorMessage.Replace("{Unchecked Step}", nextStep).Replace("{Clicked Step}", Me.lnkRemoveAuthRepCards.Text), MsgBoxStyle.Exclamation, Me.Text)
                 Exit Sub
             End If
-            Dim workingHousehold As Household
             workingHousehold = mParticipant.Household
             ' Swap in the old household so the card lookups below target it. workingHousehold is
             ' put back near the end, because later steps expect mParticipant.Household to be the
@@ -705,6 +707,8 @@ Public Class frmHHGuidedScript
             frm.Dispose()
         Catch ex As Exception
             Throw ex
+        Finally
+            If Not workingHousehold Is Nothing Then mParticipant.Household = workingHousehold
         End Try
     End Sub
 
@@ -903,8 +907,11 @@ Public Class frmHHGuidedScript
                                 Case Else
                                     ' Cancelling the direct-ship selection leaves the step without
                                     ' saving its status.
+                                    dsFrm.Dispose()
+                                    ui.Dispose()
                                     Exit Sub
                             End Select
+                            dsFrm.Dispose()
 
                             ' fiil is what gets saved and printed after the EBT send. Without
                             ' direct-ship items it stays the empty list created above, so nothing
@@ -1044,8 +1051,11 @@ Public Class frmHHGuidedScript
                                 fiil = dirForm.FoodInstrumentIssuanceList ' Get user selected items
                             Case Else ' Pressed No
                                 ' Cancelling here leaves the step incomplete.
+                                dirForm.Dispose()
+                                ui.Dispose()
                                 Exit Sub
                         End Select
+                        dirForm.Dispose()
                     End If
                 End If
             End If
