@@ -219,14 +219,20 @@ Public Class frmHouseholdFind
                     .StateWicId = Me.StateWicId
                     .Households = oHouseholds
                 End With
-                ' This form is hidden while the selection dialog is shown. Only an OK from that
+                ' This form is made transparent while the selection dialog is shown. Only an OK from that
                 ' dialog sets DialogResult here, which closes this dialog.
-                Me.Hide()
-                If f.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-                    ' Return the selected household to the calling form
-                    Me.Household = f.Households(f.SelectedIndex)
-                    Me.DialogResult = DialogResult.OK
-                End If
+                Dim dOpacity As Double = Me.Opacity
+                Me.Opacity = 0
+                Try
+                    If f.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+                        ' Return the selected household to the calling form
+                        Me.Household = f.Households(f.SelectedIndex)
+                        Me.DialogResult = DialogResult.OK
+                    End If
+                Finally
+                    Me.Opacity = dOpacity
+                    f.Dispose()
+                End Try
 
             Else
                 MsgBox(rm.GetString(10169), , Me.Text)
