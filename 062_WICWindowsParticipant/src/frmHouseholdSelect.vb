@@ -281,8 +281,8 @@ Public Class frmHouseholdSelect
             If Households.Count > 0 Then
                 aRowSelected = False
                 For RowNum = 0 To Households.Count - 1
-                    ' determine if any row of the data grid is selected
-                    If dgHouseholdChangeHis.IsSelected(RowNum) Then
+                    ' determine if this row is the data grid's current row
+                    If RowNum = dgHouseholdChangeHis.CurrentCell.RowNumber Then
                         ''get the selected row 
                         aRowSelected = True
                         If Not aRowSelected Then Exit For
@@ -427,11 +427,11 @@ Public Class frmHouseholdSelect
         Me.Cursor = Cursors.WaitCursor
         Dim aHouseholdEdit As New frmHouseholdNewRep
 
-        ' mSelectedIndex here is the value set through SelectedIndex or by an earlier OK click (0
-        ' if neither), not the grid's current row.
-        mHouseholdsCopy = ServiceAgents.Instance.ParticipantServicesAgent().GetExistingHouseholds(mHouseholds(mSelectedIndex).HouseholdId, String.Empty)
+        ' mSelectedIndex here is taken from the grid's current row.
         Try
-            aHouseholdEdit.Household = mHouseholdsCopy(mSelectedIndex)
+            mSelectedIndex = dgHouseholdChangeHis.CurrentCell.RowNumber
+            mHouseholdsCopy = ServiceAgents.Instance.ParticipantServicesAgent().GetExistingHouseholds(mHouseholds(mSelectedIndex).HouseholdId, String.Empty)
+            aHouseholdEdit.Household = mHouseholdsCopy(0)
             If aHouseholdEdit.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 ' Only on OK does the edited list replace Households and get reformatted. On
                 ' cancel, the grid keeps its current rows.
