@@ -177,10 +177,23 @@ Partial Public Class frmImmunization
 
     Private Sub UpdateImmunization()
         Dim mResourceMgr As New ResourceManager
+        Dim editedItem As ImmunizationDoseItem = Nothing
+        Dim originalReceivedDate As Date
+        Dim originalVaccineId As String = Nothing
+        Dim originalSeriesId As String = Nothing
+        Dim originalIsReceivedOnsite As Boolean
+        Dim originalDoseProvider As String = Nothing
         Try
             If SelectedIndex <> -1 Then
                 'retrieve the item from the collection
                 mImmunizationDoseItem = mParticipant.ImmunizationDoseItems.Item(SelectedIndex)
+                ' Remember the stored values so a rejected or unsaved edit can be undone.
+                editedItem = mImmunizationDoseItem
+                originalReceivedDate = editedItem.ReceivedDate
+                originalVaccineId = editedItem.VaccineId
+                originalSeriesId = editedItem.SeriesId
+                originalIsReceivedOnsite = editedItem.IsReceivedOnsite
+                originalDoseProvider = editedItem.DoseProvider
             Else
                 ' Each Add or Next click builds a fresh item, so each click saves a separate
                 ' dose.
@@ -240,6 +253,13 @@ Partial Public Class frmImmunization
             End If
 
         Catch exc As Exception
+            If editedItem IsNot Nothing Then
+                editedItem.ReceivedDate = originalReceivedDate
+                editedItem.VaccineId = originalVaccineId
+                editedItem.SeriesId = originalSeriesId
+                editedItem.IsReceivedOnsite = originalIsReceivedOnsite
+                editedItem.DoseProvider = originalDoseProvider
+            End If
             Throw exc
 
         Finally
