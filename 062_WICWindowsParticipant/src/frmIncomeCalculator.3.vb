@@ -256,6 +256,7 @@ Partial Public Class frmIncomeCalculator
     ''' </summary>
     Private Sub AddLineItemsInTreeView(ByVal NodeCollection As System.Windows.Forms.TreeNodeCollection, ByVal lineItemDescription As String, Optional ByVal newLineItemDescription As String = "")
         Dim Node As System.Windows.Forms.TreeNode
+        Dim HandledNode As TreeNode = Nothing
         Dim ParentNode As TreeNode
 
         Me.Cursor = Cursors.WaitCursor
@@ -265,12 +266,13 @@ Partial Public Class frmIncomeCalculator
                 If (Node.Text.IndexOf("-") <> -1 AndAlso WIC.Common.Utilities.IsDate(Node.Text.Substring(0, Node.Text.IndexOf("-")))) Then
                     If (DateDiff(DateInterval.Day, CDate(Node.Text.Substring(0, Node.Text.IndexOf("-"))), Now, _
                         FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) = 0) And (Node.Tag.ToString().Trim() = "Y") Then
-                        AddLineItems(Node, lineItemDescription, newLineItemDescription)  '111
+                        If Node IsNot HandledNode Then AddLineItems(Node, lineItemDescription, newLineItemDescription)  '111
                     Else
                         Node = Node.NextNode
                         If Node Is Nothing Then Exit For
                         ParentNode = Node.Parent
                         AddLineItems(Node, lineItemDescription, newLineItemDescription)
+                        HandledNode = Node
                     End If
 
                 End If
