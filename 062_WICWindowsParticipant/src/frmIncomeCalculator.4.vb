@@ -152,7 +152,7 @@ Partial Public Class frmIncomeCalculator
             AddIncomeColumnsToDataGrid()
 
             'Get everyones income - they may have earned dollars
-            If Me.Member IsNot Nothing Or Me.Household IsNot Nothing Then
+            If Me.Member IsNot Nothing Then
 
                 ' Member must be set here, because its HouseholdId selects the household.
                 Dim householdMembers As Members = Instance.ParticipantServicesAgent().GetHouseholdMembers(Me.Member.HouseholdId)
@@ -212,9 +212,9 @@ Partial Public Class frmIncomeCalculator
 
                 Next
 
-                ' This runs when neither branch above matched any member. CurrentIncomeContact
-                ' must be non-null here.
-                If Not IsCurIncomeFound Then
+                ' This runs when neither branch above matched any member and a current income
+                ' contact is set.
+                If Not IsCurIncomeFound AndAlso CurrentIncomeContact IsNot Nothing Then
                     For Each householdMember As Member In householdMembers
 
                         If CurrentIncomeContact.StateWicId = householdMember.StateWicId Then
@@ -305,7 +305,7 @@ Partial Public Class frmIncomeCalculator
         'this for databinding of Adjunctive eligibility info
         chkPendingProofOfIncome.Checked = mCurrentIncomeContact.IsPendingProof
         ' Loads the proofs recorded for this contact's own screen date.
-        mAdjEligContact = LoadPreviousAdjEligContacts(mCurrentIncomeContact.StateWicId, mCurrentIncomeContact.ScreenDate.ToString("MM/dd/yyyy"))
+        mAdjEligContact = LoadPreviousAdjEligContacts(mCurrentIncomeContact.StateWicId, mCurrentIncomeContact.ScreenDate.Date)
         LoadAdjunctiveEligibilityOptionValues(mCurrentIncomeContact.StateWicId, mCurrentIncomeContact.ScreenDate.ToString("MM/dd/yyyy"), True, False, False)
 
 
