@@ -66,14 +66,13 @@ Partial Public Class frmIncomeCalculator
                         copyadjElig = True
                     Else
                         ' Reaching here means the item is inactive, or it belongs to another
-                        ' member and is individual-only. The second message needs the same member,
-                        ' so it only adds to the inactive case. An active individual-only item of
-                        ' another member is skipped with no message.
+                        ' member and is individual-only. The second message covers the
+                        ' individual-only item of another member.
                         If Not mAdjEligContact.IsActive(adjunctiveEligibilites.Table.Copy(), AdjunctiveEligibilty.FoodStamps) Then
 
                             MsgBox(mResourceManager.GetString(10599).Replace("{Description}", "Food Stamps"), MsgBoxStyle.Information, InitialWindowTitle)
                         End If
-                        If (mCurrentIncomeContact.StateWicId.Equals(mSelectedStateWICID) And mAdjEligContact.IsIndividualOnly(AdjunctiveEligibilty.FoodStamps)) Then
+                        If (Not mCurrentIncomeContact.StateWicId.Equals(mSelectedStateWICID) And mAdjEligContact.IsIndividualOnly(AdjunctiveEligibilty.FoodStamps)) Then
                             MsgBox(mResourceManager.GetString(10600).Replace("{Description}", "Food Stamps"), MsgBoxStyle.Information, InitialWindowTitle)
 
                         End If
@@ -131,7 +130,7 @@ Partial Public Class frmIncomeCalculator
                         If Not mAdjEligContact.IsActive(adjunctiveEligibilites.Table.Copy(), AdjunctiveEligibilty.TANFAsstFood) Then
                             MsgBox(mResourceManager.GetString(10599).Replace("{Description}", "TANF"), MsgBoxStyle.Information, InitialWindowTitle)
                         End If
-                        If (mCurrentIncomeContact.StateWicId.Equals(mSelectedStateWICID) And mAdjEligContact.IsIndividualOnly(AdjunctiveEligibilty.TANFAsstFood)) Then
+                        If (Not mCurrentIncomeContact.StateWicId.Equals(mSelectedStateWICID) And mAdjEligContact.IsIndividualOnly(AdjunctiveEligibilty.TANFAsstFood)) Then
                             MsgBox(mResourceManager.GetString(10600).Replace("{Description}", "TANF"), MsgBoxStyle.Information, InitialWindowTitle)
                         End If
 
@@ -176,7 +175,7 @@ Partial Public Class frmIncomeCalculator
                         If Not mAdjEligContact.IsActive(adjunctiveEligibilites.Table.Copy(), AdjunctiveEligibilty.Medicaid) Then
                             MsgBox(mResourceManager.GetString(10599).Replace("{Description}", Medicaid), MsgBoxStyle.Information, InitialWindowTitle)
                         End If
-                        If (mCurrentIncomeContact.StateWicId.Equals(mSelectedStateWICID) And mAdjEligContact.IsIndividualOnly(AdjunctiveEligibilty.Medicaid)) Then
+                        If (Not mCurrentIncomeContact.StateWicId.Equals(mSelectedStateWICID) And mAdjEligContact.IsIndividualOnly(AdjunctiveEligibilty.Medicaid)) Then
                             MsgBox(mResourceManager.GetString(10600).Replace("{Description}", Medicaid), MsgBoxStyle.Information, InitialWindowTitle)
                         End If
 
@@ -220,7 +219,7 @@ Partial Public Class frmIncomeCalculator
                         If Not mAdjEligContact.IsActive(adjunctiveEligibilites.Table.Copy(), AdjunctiveEligibilty.FDPIR) Then
                             MsgBox(mResourceManager.GetString(10599).Replace("{Description}", FDPIR), MsgBoxStyle.Information, InitialWindowTitle)
                         End If
-                        If (mCurrentIncomeContact.StateWicId.Equals(mSelectedStateWICID) And mAdjEligContact.IsIndividualOnly(AdjunctiveEligibilty.FDPIR)) Then
+                        If (Not mCurrentIncomeContact.StateWicId.Equals(mSelectedStateWICID) And mAdjEligContact.IsIndividualOnly(AdjunctiveEligibilty.FDPIR)) Then
                             MsgBox(mResourceManager.GetString(10600).Replace("{Description}", FDPIR), MsgBoxStyle.Information, InitialWindowTitle)
                         End If
 
@@ -264,7 +263,7 @@ Partial Public Class frmIncomeCalculator
                         If Not mAdjEligContact.IsActive(adjunctiveEligibilites.Table.Copy(), AdjunctiveEligibilty.OTHER) Then
                             MsgBox(mResourceManager.GetString(10599).Replace("{Description}", Other + " option"), MsgBoxStyle.Information, InitialWindowTitle)
                         End If
-                        If (mCurrentIncomeContact.StateWicId.Equals(mSelectedStateWICID) And mAdjEligContact.IsIndividualOnly(AdjunctiveEligibilty.OTHER)) Then
+                        If (Not mCurrentIncomeContact.StateWicId.Equals(mSelectedStateWICID) And mAdjEligContact.IsIndividualOnly(AdjunctiveEligibilty.OTHER)) Then
                             MsgBox(mResourceManager.GetString(10600).Replace("{Description}", Other + " option"), MsgBoxStyle.Information, InitialWindowTitle)
                         End If
 
