@@ -497,8 +497,8 @@ Partial Public Class frmIncomeCalculator
                 treeNodeText = treeNodeText.Replace(mSelectedScreenDate.ToString("MM/dd/yyyy"), mCurrentIncomeContact.ScreenDate)
                 ' The current contact's node is taken to be the first child of the first root
                 ' node.
-                CtlIncomeHistory.tvIncomeContacts.Nodes(0).Nodes(0).Text = treeNodeText
                 If CtlIncomeHistory.tvIncomeContacts.Nodes(0).Nodes.Count > 0 Then
+                    CtlIncomeHistory.tvIncomeContacts.Nodes(0).Nodes(0).Text = treeNodeText
                     CurrentIncomeContact.IsCopied = True
                     CtlIncomeHistory.CurrentIncomeContact = CurrentIncomeContact
                     CtlIncomeHistory.RefreshCurrentIncomeNode()
@@ -644,6 +644,7 @@ Partial Public Class frmIncomeCalculator
             End If
             Me.Cursor = Cursors.Default
             incomeItem = Nothing
+            frm.Dispose()
             frm = Nothing
             dtIncomeItems = Nothing
         End Try
