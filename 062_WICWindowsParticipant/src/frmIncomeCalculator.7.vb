@@ -502,7 +502,7 @@ Partial Public Class frmIncomeCalculator
             AddEventForComboBoxes()
 
             ' OK is enabled only on a node whose date is today.
-            If CDate(strDate) <> DateTime.MinValue Then
+            If WIC.Common.Utilities.IsDate(strDate) AndAlso CDate(strDate) <> DateTime.MinValue Then
                 If CDate(strDate) = DateTime.Today Then
                     btnOK.Enabled = True
                 Else
