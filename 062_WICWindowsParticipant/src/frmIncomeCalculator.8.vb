@@ -200,7 +200,7 @@ Partial Public Class frmIncomeCalculator
         Dim i As Int32
 
         If nodeText.IndexOf(",") = -1 Then
-            nodeText = " " & proofCodes
+            treeNodeText = " " & proofCodes
         Else
             existingArray = nodeText.Split(";"c)
             If existingArray.Length = 3 Then
