@@ -127,6 +127,8 @@ Partial Public Class frmInitialCertificationReportDialog
                     ' enforces.
                     .SelectedIndex = -1
                 End With
+            Else
+                lstServiceSites.DataSource = Nothing
             End If
         Catch ex As Exception
             Throw
@@ -197,7 +199,7 @@ Partial Public Class frmInitialCertificationReportDialog
                 ReportManager.SendReportToViewer(New InitialCertificationMissedReportDefinition(missedItems, prReports), PrinterType.Laser, 1, PaperOrientation.Landscape, False)
             End If
         Catch ex As Exception
-            HandleException(ex, Me.Text)
+            Throw
         Finally
             prReport = Nothing
             fullUserName = Nothing
