@@ -376,12 +376,12 @@ Public Class frmInterviewAgencyQuestionWizard2
             ' show up the Answer select menu options attach to the selected Answer question
             Me.AddColumns()
 
-            ' After sorting, SortValue is renumbered from 0 by position. For example, stored
-            ' values 10, 20, 30 become 0, 1, 2. Delete, move and add number from 1 instead.
+            ' After sorting, SortValue is renumbered from 1 by position. For example, stored
+            ' values 10, 20, 30 become 1, 2, 3. Delete, move and add also number from 1.
             Answers.Sort(ColAnswerSortValue, DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
             For Current As Integer = 0 To Answers.Count - 1
                 Dim Answer As WIC.Common.InterviewAnswer = Answers(Current)
-                Answer.SortValue = Current
+                Answer.SortValue = Current + 1
                 'if the question type is MR, always set NextInterviewQuestionID to 0 and disable branching interface and also sets the value into the column named ColAnswerNextQuestionID
                 If (Me.Package.Question.AnswerType = "MR") Then
                     Answer.NextInterviewQuestionID = 0
