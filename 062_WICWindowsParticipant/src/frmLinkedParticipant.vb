@@ -286,7 +286,11 @@ Public Class frmLinkedParticipant
             ' Needs Participant and its Member set whenever Show All is off.
             filters.Add(New Filter(HouseholdIdColumnName, OperatorType.otEqual, mParticipant.Member.HouseholdId), ComparerType.ctAnd)
 
-            dgLinkedParticipants.DataSource = mParticipantLinkItems.Search(filters)
+            If (mParticipantLinkItems Is Nothing) Then
+                dgLinkedParticipants.DataSource = New ParticipantLinkItems
+            Else
+                dgLinkedParticipants.DataSource = mParticipantLinkItems.Search(filters)
+            End If
         End If
 
         If (dgLinkedParticipants.DataSource.Count > 0) Then
