@@ -21,9 +21,9 @@ Public Class frmManageSurveyAnswer
             ' icon.
             Me.Icon = If(icon Is Nothing, Nothing, CType(icon.Clone(), System.Drawing.Icon))
             If Not String.IsNullOrEmpty(QuestionText) AndAlso QuestionText.LastIndexOf("(") >= 0 Then
-                ' Drops the last parenthesised suffix and the character just before it. For
-                ' example, "Age (years)" has "(" at index 4, so Substring(0, 3) gives "Age".
-                QuestionText = QuestionText.Substring(0, QuestionText.LastIndexOf("(") - 1)
+                ' Drops the last parenthesised suffix and any trailing spaces before it. For
+                ' example, "Age (years)" has "(" at index 4, so Substring(0, 4) trimmed gives "Age".
+                QuestionText = QuestionText.Substring(0, QuestionText.LastIndexOf("(")).TrimEnd()
             End If
             Me.lblQuestionValue.Text = QuestionText
             Me.Answers = Answers
