@@ -555,6 +555,7 @@ Public Class frmPWPCReferrals
                 ' Set numeric format & right justified
                 .Columns("A:A").NumberFormat = "@"
                 .Columns("C:C").NumberFormat = "@"
+                .Columns("E:E").NumberFormat = "@"
                 .Columns("L:L").NumberFormat = "mm/dd/yyyy;@"
                 .Columns("M:N").NumberFormat = "mm/dd/yyyy;@"
                 .Columns("N:N").NumberFormat = "mm/dd/yyyy;@"
@@ -635,13 +636,13 @@ Public Class frmPWPCReferrals
                 For Each objPWPCReferral As PeerCounselorReferral In mPWPCReferrals
 
                     With objPWPCReferral
-                        ' CInt throws for an ID that is not numeric, which aborts the whole
-                        ' export. Leading zeros are lost in the cell: "00123" is written as 123.
-                        oSheet.Cells(iRowNum, 1).Value = CInt(.AgencyID.PadLeft(8, CType("0", Char)).Trim)
+                        ' IDs are written as text, so leading zeros are kept: "00123" stays
+                        ' "00123".
+                        oSheet.Cells(iRowNum, 1).Value = .AgencyID.Trim
                         oSheet.Cells(iRowNum, 2).Value = .AgencyName.PadLeft(50).Trim
-                        oSheet.Cells(iRowNum, 3).Value = CInt(.ClinicID.PadLeft(8, CType("0", Char)).Trim)
+                        oSheet.Cells(iRowNum, 3).Value = .ClinicID.Trim
                         oSheet.Cells(iRowNum, 4).Value = .ClinicName.PadLeft(50).Trim
-                        oSheet.Cells(iRowNum, 5).Value = CInt(.StateWICID.PadLeft(8, CType("0", Char)).Trim)
+                        oSheet.Cells(iRowNum, 5).Value = .StateWICID.Trim
                         oSheet.Cells(iRowNum, 6).Value = .ParticipantName.PadLeft(50).Trim
                         oSheet.Cells(iRowNum, 7).Value = .Address.Trim
                         oSheet.Cells(iRowNum, 8).Value = .City.Trim
