@@ -460,10 +460,10 @@ Public Class frmPeerCounselorReferral
             ' The flag limits Verify to the empty-date check while focus leaves the date control.
             mUpdatingCalendarControl = True
             Verify()
-            mUpdatingCalendarControl = False
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
+            mUpdatingCalendarControl = False
             Me.Cursor = Cursors.Default
         End Try
     End Sub
