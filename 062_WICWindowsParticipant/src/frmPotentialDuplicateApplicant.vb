@@ -445,8 +445,8 @@ Public Class frmPotentialDuplicateApplicant
         Catch exc As Exception
             HandleException(exc, Me.Text)
         Finally
-            Me.Dispose()
             Me.Cursor = Cursors.Default
+            Me.Close()
         End Try
     End Sub
 
