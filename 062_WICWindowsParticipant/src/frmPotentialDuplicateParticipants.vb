@@ -251,7 +251,7 @@ Public Class frmPotentialDuplicateParticipants
     Private Sub btnExportToExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportToExcel.Click
         Me.Cursor = Cursors.WaitCursor
         Try
-            Dim SaveExcelFileDialog As New SaveFileDialog
+            Using SaveExcelFileDialog As New SaveFileDialog
             SaveExcelFileDialog.Filter = "Excel files (*.xlsx)|*.xlsx"
             If SaveExcelFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Dim filename As String = SaveExcelFileDialog.FileName
@@ -260,6 +260,7 @@ Public Class frmPotentialDuplicateParticipants
                 Dim ep As New Windows.Common.DatasetExcelConversion()
                 ep.ConvertDgvToFile(dgv, colNames, colIndexes, filename, False, False)
             End If
+            End Using
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
@@ -317,7 +318,7 @@ Public Class frmPotentialDuplicateParticipants
             Select Case test.Datatype.Name
                 Case GetType(System.String).Name
                     For Each dgvr In dgv.Rows
-                        If dgvr.Cells(nbr).Value Is Nothing Then Continue For
+                        If dgvr.Cells(nbr).Value Is Nothing OrElse IsDBNull(dgvr.Cells(nbr).Value) Then Continue For
                         dftVal = dgvr.Cells(nbr).Value.ToString()
                         comparisonVal = test.GetComparisonString(dftVal)
                         dgvr.Cells(nbr).Value = comparisonVal
