@@ -495,14 +495,14 @@ Public Class frmReferralContact
                     End If
                 Next
 
-                If referralLetterCorrectionsCount <> 0 Then
-                    ServiceAgents.Instance.SystemServicesAgent().RecordStaffTask(Utilities.StaffTask.ReferralContact, referralLetterCorrectionsCount)
-                End If
-
                 ServiceAgents.Instance.ParticipantServicesAgent().SaveReferralContacts(SelectedReferrals)
                 ' After a successful save, the current keys become the originals, so a later save
                 ' from this instance treats the saved values as the starting point.
                 CopyCurrentKeysToOriginalKeys(SelectedReferrals)
+
+                If referralLetterCorrectionsCount <> 0 Then
+                    ServiceAgents.Instance.SystemServicesAgent().RecordStaffTask(Utilities.StaffTask.ReferralContact, referralLetterCorrectionsCount)
+                End If
 
                 Dim cettHistoryManager As New CertHistoryManager()
                 ' Reached only when the save did not throw, so the certification step is marked
