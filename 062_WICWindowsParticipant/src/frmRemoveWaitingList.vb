@@ -35,7 +35,7 @@ Partial Public Class frmRemoveWaitingList
             ' Rules from an earlier OK click would otherwise pile up.
             mBrokenRules.Clear()
             ClearHalo()
-            If cboReasonRemoved.Text.Trim = String.Empty Then
+            If cboReasonRemoved.Text.Trim = String.Empty OrElse cboReasonRemoved.SelectedValue Is Nothing Then
                 mBrokenRules.Add(Rule.LevelTypeEnum.Error, resourceMgr.GetString(10041).Replace("{Control Label}", lblReasonRemoved.Text), _
                                                "", CType(cboReasonRemoved.Tag, String))
             End If
