@@ -242,9 +242,9 @@ Public Class frmReportDialogAgencyClinicDateRange
 
          'check that the to date is greater than the from date
          If uccFrom.Enabled And uccTo.Enabled Then
-            ' This runs whenever From has a value, even if To is empty. An empty To is
-            ' Date.MinValue here and also fails this comparison.
-            If (Not uccFrom.Value Is DBNull.Value) Then
+            ' This runs when From has a value and the range check above did not run, even if To
+            ' is empty. An empty To is Date.MinValue here and also fails this comparison.
+            If (Not uccFrom.Value Is DBNull.Value) And Not (mFromDateFlag And mToDateFlag) Then
                If mToDate < mFromDate Then
                   mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.HighImportance, _
                       mResourceManager.GetString(10012D), "", CType(uccTo.Tag, String))
@@ -308,6 +308,8 @@ Public Class frmReportDialogAgencyClinicDateRange
                ' report.
                .SelectedIndex = -1
             End With
+         Else
+            lstServiceSites.DataSource = Nothing
          End If
       Catch ex As Exception
          Throw ex
