@@ -269,7 +269,7 @@ Public Class frmReportDialogWithAgencyClinicReportTypeMonthYear
         Try
             filters.Add(New DRALENIA.BPDS.DataAccess.Filter("AgencyId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, agencyId), DRALENIA.BPDS.DataAccess.ComparerType.And_)
             localData.GetData(WIC.LocalCache.LocalReferenceData.TableEnum.X_SERVICE_SITES, WIC.Utilities.Mapping.ServiceSiteMapping.GetMappings(), oSites, filters, False)
-            ' When the agency has no sites, the list is left as it was.
+            ' When the agency has no sites, the list is emptied.
             If oSites.Count > 0 Then
                 With Me.lstServiceSites
                     .BindingContext = New BindingContext
@@ -278,6 +278,8 @@ Public Class frmReportDialogWithAgencyClinicReportTypeMonthYear
                     .DataSource = oSites
                     .SelectedIndex = -1
                 End With
+            Else
+                Me.lstServiceSites.DataSource = Nothing
             End If
         Catch ex As Exception
             Throw ex
