@@ -241,7 +241,7 @@ Public Class frmReportDialogWithCategoryAgency
             End If
 
         Catch ex As Exception
-            CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            Me.HandleException(ex, Me.Text)
         Finally
             colAgencies = Nothing
         End Try
