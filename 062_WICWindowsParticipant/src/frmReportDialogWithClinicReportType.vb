@@ -204,9 +204,11 @@ Public Class frmReportDialogWithClinicReportType
             lstrYear = nudYear.Value.ToString()
 
             ' The report date is the first day of the chosen month. It must be built before the
-            ' checks below, because the month-end comparison uses it. Int32.Parse throws if no
-            ' month is selected, and that exception is turned into a rule by the Catch.
-            lvntReportDate = New Date(Int32.Parse(lstrYear), Int32.Parse(lstrMonth), 1, 0, 0, 0)
+            ' checks below, because the month-end comparison uses it. It is built only when a
+            ' month is selected; otherwise the missing-month check below reports it.
+            If cboMonth.SelectedIndex <> -1 Then
+                lvntReportDate = New Date(Int32.Parse(lstrYear), Int32.Parse(lstrMonth), 1, 0, 0, 0)
+            End If
 
             ' Each missing-field message is built from resource 10122, with the control's label
             ' text substituted in.
