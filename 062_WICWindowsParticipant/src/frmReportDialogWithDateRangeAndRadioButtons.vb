@@ -128,11 +128,11 @@ Public Class frmReportDialogWithDateRangeAndRadioButtons
                         Dim StartDate As Date = CDate(Me.uccFrom.Value)
                         ' Snaps the start to the first of its month. For example, 02/17/2024
                         ' becomes 02/01/2024.
-                        StartDate = CDate(StartDate.ToString("MM") & "/01/" & StartDate.ToString("yyyy"))
+                        StartDate = New Date(StartDate.Year, StartDate.Month, 1)
                         Me.uccFrom.Value = StartDate.ToString("d")
                         ' Ends the range on the month's last day. DaysInMonth accounts for leap
                         ' years, so February 2024 ends on 02/29/2024.
-                        Me.uccTo.Value = StartDate.Month.ToString("00") & "/" & Date.DaysInMonth(StartDate.Year, StartDate.Month).ToString("00") & "/" & StartDate.Year.ToString("0000")
+                        Me.uccTo.Value = New Date(StartDate.Year, StartDate.Month, Date.DaysInMonth(StartDate.Year, StartDate.Month)).ToString("d")
                     End If
                 Else
                     If Convert.ToDateTime(Me.uccFrom.Text) > Convert.ToDateTime(Me.uccTo.Text) Then
