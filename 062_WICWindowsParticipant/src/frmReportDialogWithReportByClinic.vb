@@ -340,6 +340,9 @@ Public Class frmReportDialogWithReportByClinic
                 ' Selecting the agency raises cboAgency_SelectedIndexChanged, which loads that
                 ' agency's clinics and leaves none selected.
                 cboAgency.SelectedValue = mAgencyId
+                If AllowMoreThanOneClinic = False AndAlso mClinicId.Length > 0 Then
+                    cboClinic.SelectedValue = mClinicId
+                End If
             End If
 
             ' Matches the clinic scope checked at the start of Initialize.
@@ -609,6 +612,7 @@ Public Class frmReportDialogWithReportByClinic
                 cboAgency.DisplayMember = "Name"
                 cboAgency.ValueMember = "AgencyId"
             Else
+                cboAgency.DataSource = Nothing
                 cboAgency.Items.Clear()
             End If
             ' Leaves no agency selected, so clinics are not loaded until the user picks one.
