@@ -327,6 +327,7 @@ Partial Public Class frmStateOfficeReportList
                 Throw ex
             Finally
                 summaryItems = Nothing
+                formGenerateReport.Dispose()
             End Try
 
         End Sub
@@ -390,6 +391,7 @@ Partial Public Class frmStateOfficeReportList
                 Throw ex
             Finally
                 IncomeGuidelineItems = Nothing
+                formGenerateReport.Dispose()
             End Try
 
         End Sub
@@ -428,6 +430,7 @@ Partial Public Class frmStateOfficeReportList
                 Throw ex
             Finally
                 xmlTranslator = Nothing
+                formGenerateReport.Dispose()
 
             End Try
         End Sub
@@ -469,6 +472,7 @@ Partial Public Class frmStateOfficeReportList
                 Throw ex
             Finally
                 xmlTranslator = Nothing
+                formGenerateReport.Dispose()
 
             End Try
         End Sub
@@ -548,6 +552,7 @@ Partial Public Class frmStateOfficeReportList
                 Throw ex
             Finally
                 xmlTranslator = Nothing
+                formGenerateReport.Dispose()
 
             End Try
 
