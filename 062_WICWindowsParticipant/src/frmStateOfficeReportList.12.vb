@@ -97,12 +97,14 @@ Partial Public Class frmStateOfficeReportList
             End If
         Catch ex As Exception
             Throw ex
+        Finally
+            dialogReportByAgency.Dispose()
         End Try
     End Sub
 
     ''' <summary>
     ''' Follows the same flow as the package cost report, for enrollees by age and
-    ''' race/ethnicity. The Finally block clears only the local translator reference.
+    ''' race/ethnicity. The Finally block clears the local translator reference and disposes of the dialog.
     ''' </summary>
     Private Sub GenerateEnrolleesByAgeRace()
         Dim dialogReportByAgency As New frmReportDialogWithReportByAgency()
@@ -172,6 +174,7 @@ Partial Public Class frmStateOfficeReportList
             Throw ex
         Finally
             xmlTranslator = Nothing
+            dialogReportByAgency.Dispose()
         End Try
 
     End Sub
@@ -250,6 +253,7 @@ Partial Public Class frmStateOfficeReportList
             Throw ex
         Finally
             xmlTranslator = Nothing
+            dialogReportWithMonthYear.Dispose()
         End Try
 
     End Sub
@@ -326,6 +330,7 @@ Partial Public Class frmStateOfficeReportList
             Throw ex
         Finally
             xmlTranslator = Nothing
+            dialogReportWithMonthYear.Dispose()
         End Try
 
     End Sub
@@ -420,6 +425,7 @@ Partial Public Class frmStateOfficeReportList
             Throw ex
         Finally
             xmlTranslator = Nothing
+            dlgReportByClinic.Dispose()
         End Try
     End Sub
 
@@ -479,6 +485,7 @@ Partial Public Class frmStateOfficeReportList
             Throw ex
         Finally
             xmlTranslator = Nothing
+            rptReportDialogByAgency.Dispose()
         End Try
 
     End Sub
@@ -531,6 +538,7 @@ Partial Public Class frmStateOfficeReportList
             Throw ex
         Finally
             xmlTranslator = Nothing
+            rptReportDialogByAgency.Dispose()
         End Try
     End Sub
 
@@ -586,6 +594,7 @@ Partial Public Class frmStateOfficeReportList
             Throw ex
         Finally
             xmlTranslator = Nothing
+            rptReportDialogByAgency.Dispose()
         End Try
     End Sub
 
