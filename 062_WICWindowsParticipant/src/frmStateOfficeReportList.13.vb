@@ -110,6 +110,8 @@ Partial Public Class frmStateOfficeReportList
             End With
         Catch ex As Exception
             Throw ex
+        Finally
+            reportDialog.Dispose()
         End Try
     End Sub
 
@@ -119,7 +121,7 @@ Partial Public Class frmStateOfficeReportList
     ''' </summary>
     Private Sub GenerateFormulaSupplementOfBFIReport()
 
-        Dim reportDialog As New frmReportDialogWithMonthYear
+        Using reportDialog As New frmReportDialogWithMonthYear
         Dim reportSubmitDate As String
         Dim ds As New DataSet
         Dim parameterTemplate As New ReportParameter
@@ -196,6 +198,7 @@ Partial Public Class frmStateOfficeReportList
                 ReportManager.SendReportToViewer(report)
             End If
         End If
+        End Using
 
     End Sub
 
@@ -215,7 +218,7 @@ Partial Public Class frmStateOfficeReportList
         Dim grantee As String = String.Empty
 
         Try
-            Dim reportDialog As New frmReportDialogWithReportByClinic()
+            Using reportDialog As New frmReportDialogWithReportByClinic()
             reportDialog.Text = "Generate Participation by Priority/Category/Ethnicity Group Report"
             reportDialog.HelpProvider = HelpIntegration.StateOfficeHelpFilename & "Generate_Participation_by_Priority_Category_Ethnicity_Group_Report_SCREEN.htm"
             reportDialog.HelpNameSpace = HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.Agency, HelpIntegration.MainExecutableModeEnum.StateOfficeMode)
@@ -283,6 +286,7 @@ Partial Public Class frmStateOfficeReportList
                     End If
                 End With
             End If
+            End Using
 
         Catch ex As Exception
             Throw ex
