@@ -609,7 +609,7 @@ Partial Public Class frmStateOfficeReportList
       Catch ex As Exception
          HandleException(ex, Me.Text)
       Finally
-
+         reportDlg.Dispose()
          Me.Cursor = Cursors.Default
       End Try
 
