@@ -80,10 +80,10 @@ Partial Public Class frmStateOfficeReportList
             reportParams(0).Value = WIC.LocalCache.BusinessRules.GetReportHeading
 
             '++ month and year
-            theDate = CType((intMonth.ToString("00") & "/01/" & intYear.ToString("0000")), Date)
-            ' theDate is parsed from a month/day/year string. For example, month 3 of 2010
-            ' gives "03/01/2010" and, under an English culture, "Month of March 2010". Both
-            ' the parse and the month name follow the current culture.
+            theDate = New Date(intYear, intMonth, 1)
+            ' theDate is built from the year, month and day 1. For example, month 3 of 2010
+            ' gives 1 March 2010 and, under an English culture, "Month of March 2010". The
+            ' month name follows the current culture.
             reportParams(1) = New WIC.Reporting.ReportParameter
             reportParams(1).Name = "parPeriod"
             reportParams(1).Value = "Month of " & theDate.ToString("MMMM") & " " & theDate.ToString("yyyy")
@@ -195,6 +195,7 @@ Partial Public Class frmStateOfficeReportList
             ' within HelpNamespace.
             objDispositionReport.HelpProvider1.SetHelpKeyword(objDispositionReport, "Common\Generate_How_Clients_Heard_about_WIC_Report_SCREEN.htm")
             objDispositionReport.ShowDialog()
+            objDispositionReport.Dispose()
 
         Catch ex As Exception
             ' Rethrown so that lstReportSelection_DoubleClick reports it through
@@ -297,6 +298,7 @@ Partial Public Class frmStateOfficeReportList
             objIneligibilitySummary.HelpProvider1.SetHelpKeyword(objIneligibilitySummary, "Common\Generate_Ineligibility_Summary_Report_SCREEN.htm")
 
             objIneligibilitySummary.ShowDialog()
+            objIneligibilitySummary.Dispose()
 
         Catch ex As Exception
             Throw ex
@@ -544,6 +546,7 @@ Partial Public Class frmStateOfficeReportList
             objDialog.HelpNameSpace = WIC.Common.HelpIntegration.GetHelpPath(WIC.Common.HelpIntegration.MainExecutableEnum.Standard, WIC.Common.HelpIntegration.MainExecutableModeEnum.StateOffice)
             objDialog.HelpProvider = "Common\Generate_Waiting_List_Summary_Report_SCREEN.htm"
             objDialog.ShowDialog()
+            objDialog.Dispose()
 
         Catch ex As Exception
             Throw ex
@@ -585,6 +588,7 @@ Partial Public Class frmStateOfficeReportList
         objReportDialog.StateAgencyMode = True
         objReportDialog.AgencyID = WIC.Shared.Security.ApplicationManager.CurrentStaffMember.Location.AgencyId
         objReportDialog.ShowDialog()
+        objReportDialog.Dispose()
 
     End Sub
 
