@@ -18,7 +18,7 @@ Partial Public Class frmStateOfficeReportList
     '' PURPOSE : Generate the One To One Reconciliation Report for State Office Reports
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     Private Sub GenerateOneToOneReconReport()
-        Dim oReportDialog As New WIC.Windows.Common.frmReportDialogWithMonthYear
+        Using oReportDialog As New WIC.Windows.Common.frmReportDialogWithMonthYear
         Dim ds As New DataSet()
         Dim iIssuanceType As WIC.Common.Utilities.ClinicIssuanceType = WIC.Common.Utilities.ClinicIssuanceType.ALL
         Dim dsForReport As New WIC.DirectDistribution.dsOneTo1ReconciliationDD()
@@ -153,6 +153,7 @@ Partial Public Class frmStateOfficeReportList
                 End If
             End If
         End If
+        End Using
 
 
     End Sub
