@@ -407,7 +407,6 @@ Partial Public Class frmStateOfficeReportList
             lstReportSelection.Items(lstReportSelection.Items.Count - 1).ImageIndex = 0
             lstReportSelection.Items(lstReportSelection.Items.Count - 1).SubItems.Add("Lists breast pumps returned to the manufacturer.")
             lstReportSelection.Items(lstReportSelection.Items.Count - 1).SubItems.Add(ApplicationBreastPumpReports)
-            lstReportSelection.Items(lstReportSelection.Items.Count - 1).SubItems.Add(ApplicationBreastPumpReports)
 
             lstReportSelection.Items.Add("Breast Pumps Loaned to Locations")
             lstReportSelection.Items(lstReportSelection.Items.Count - 1).ImageIndex = 0
