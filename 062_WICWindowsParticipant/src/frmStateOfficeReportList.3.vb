@@ -89,6 +89,7 @@ Partial Public Class frmStateOfficeReportList
             Throw ex
         Finally
             arrRptParameters = Nothing
+            incomeEligibility.Dispose()
         End Try
     End Sub
 
@@ -146,6 +147,7 @@ Partial Public Class frmStateOfficeReportList
             Throw ex
         Finally
             arrRptParameters = Nothing
+            fIRedemptiondlg.Dispose()
         End Try
     End Sub
 
@@ -316,10 +318,10 @@ Partial Public Class frmStateOfficeReportList
         Finally
             arrRptParameters = Nothing
             cashedExceptionsItemsList = Nothing
+            ' This runs whether or not an exception leaves the Try block; the other report methods
+            ' also dispose their dialog in Finally.
+            rptDialog.Dispose()
         End Try
-        ' This runs only when no exception leaves the Try block; the other report methods dispose
-        ' their dialog in Finally.
-        rptDialog.Dispose()
     End Sub
 
     ''' <summary>
