@@ -354,6 +354,7 @@ Partial Public Class frmStateOfficeReportList
         Catch ex As Exception
             Throw ex
         End Try
+        dlg.Dispose()
     End Sub
 #End Region
 
