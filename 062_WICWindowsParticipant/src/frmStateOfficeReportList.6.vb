@@ -170,6 +170,7 @@ Partial Public Class frmStateOfficeReportList
         Finally
             xRptParameter = Nothing
             xGoalSettingListItems = Nothing
+            xObj.Dispose()
         End Try
     End Sub
 
@@ -236,6 +237,7 @@ Partial Public Class frmStateOfficeReportList
         Finally
             xRptParameter = Nothing
             xFormulaListItems = Nothing
+            xReportDialog.Dispose()
         End Try
     End Sub
 
@@ -443,6 +445,7 @@ Partial Public Class frmStateOfficeReportList
             Throw ex
         Finally
             xRptParameter = Nothing
+            xObj.Dispose()
         End Try
     End Sub
 
@@ -526,14 +529,13 @@ Partial Public Class frmStateOfficeReportList
 
             End If
         Catch ex As Exception
-            ' Failures propagate to the caller, and the Dispose after the Try block is then not
-            ' reached.
+            ' Failures propagate to the caller; the dialog is still disposed in Finally.
             Throw ex
         Finally
             xRptParameter = Nothing
             xNonParticipationReasonListItems = Nothing
+            xObj.Dispose()
         End Try
-        xObj.Dispose()
     End Sub
 
 #End Region
