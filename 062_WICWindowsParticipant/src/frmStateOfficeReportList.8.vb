@@ -327,6 +327,7 @@ Partial Public Class frmStateOfficeReportList
 
         Finally
             reportParms = Nothing
+            dlg.Dispose()
         End Try
 
     End Sub
