@@ -188,6 +188,7 @@ Partial Public Class frmStateOfficeReportList
         Finally
             ' Runs whether the dialog was confirmed, cancelled or failed.
             rptParameter = Nothing
+            report_dlg.Dispose()
         End Try
     End Sub
 
@@ -198,12 +199,13 @@ Partial Public Class frmStateOfficeReportList
     '----------------------------------------------------------------------
     Private Sub GenerateParticipantFIReport()
 
+        Dim rpt_dlg As frmReportDialogWithMonthYear = Nothing
         Try
 
             Dim objDataSet As System.Data.DataSet
 
             ' This dialog supplies only month, year and destination.
-            Dim rpt_dlg As New frmReportDialogWithMonthYear()
+            rpt_dlg = New frmReportDialogWithMonthYear()
             Dim pSetting As New PrintSettings()
 
             Dim insReportParameter As New ReportParameter
@@ -277,6 +279,8 @@ Partial Public Class frmStateOfficeReportList
         Catch ex As Exception
 
             HandleException(ex, Me.Text)
+        Finally
+            If rpt_dlg IsNot Nothing Then rpt_dlg.Dispose()
         End Try
     End Sub
 
@@ -413,6 +417,7 @@ Partial Public Class frmStateOfficeReportList
             ' Runs on every path, including cancel and error.
             reportParameters = Nothing
             objListItems = Nothing
+            rpt_dlg.Dispose()
         End Try
 
     End Sub
@@ -454,8 +459,8 @@ Partial Public Class frmStateOfficeReportList
 
                 startDate = CDate(reportMonth & "/01/" & reportYear)
                 ' The lower bound sent to the service is two months before the selected month,
-                ' built in the same year as the report.
-                Dim trimStartDate As Date = CDate((reportMonth - 2) & "/01/" & reportYear)
+                ' rolling back into the prior year when needed.
+                Dim trimStartDate As Date = startDate.AddMonths(-2)
                 ' startDate is used only to find the last day of the selected month. The service
                 ' receives trimStartDate as the lower bound.
                 endDate = CDate(startDate).AddDays(System.DateTime.DaysInMonth(reportYear, reportMonth) - 1)
@@ -515,6 +520,7 @@ Partial Public Class frmStateOfficeReportList
         Finally
             rptParam = Nothing
             prescriptionReportItems = Nothing
+            report_dlg.Dispose()
         End Try
     End Sub
 
