@@ -424,10 +424,10 @@ Public Class frmVocCert
             If Not cboWicStatus.SelectedIndex = -1 Then
                 AgeCategory = ParticipantUtils.GetAgeCategory(cboWicStatus.SelectedValue, Member.DateOfBirth)
                 If AgeCategory.AgeCategoryId.Length = 0 Then
-                    Expired = True
                     If Not Expired Then
                         mBrokenRules.Add(Rule.LevelTypeEnum.Error, "WIC Category is not valid for client's date of birth (" + Member.DateOfBirth.ToShortDateString + ")", "", "WicStatusCode")
                     End If
+                    Expired = True
                 Else
                     AgeCategory = Nothing
                 End If
