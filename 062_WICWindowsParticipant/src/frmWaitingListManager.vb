@@ -256,6 +256,8 @@ Public Class frmWaitingListManager
                             Exit For
                         End If
                         oIndex = oIndex - 1
+                    ElseIf oIndex = mWaitingListItems.Count Then
+                        mWaitingListItems.RemoveAt(oIndex - 1)
                     End If
                 Next
             End If
@@ -537,8 +539,8 @@ Public Class frmWaitingListManager
                 mWaitingListItems.Sort(WaitingListDateMappingColumn, DataAccess.SortDirection.Ascending)
                 FilterGrid()
             End If
-            ' This check runs whatever the activation dialog returned.
-            If oFrmActivateWaitingList.isActivationNoticeQueued = True Then
+            ' This check runs only when the activation dialog returned Yes.
+            If oFrmActivateWaitingList.DialogResult = DialogResult.Yes AndAlso oFrmActivateWaitingList.isActivationNoticeQueued = True Then
                 ' Activation Notice is selected, hence create and show the report
                 Dim oReportEngine As New WIC.Windows.Reporting.ReportEngine()
                 Dim oPrintSettings As New WIC.Windows.Reporting.PrintSettings()
@@ -595,6 +597,7 @@ Public Class frmWaitingListManager
             HandleException(ex, Me.Text)
         Finally
             oFrmAppointmentScheduling.Close()
+            oFrmAppointmentScheduling.Dispose()
             oWaitingListItem = Nothing
             Me.Cursor = Cursors.Default
         End Try
