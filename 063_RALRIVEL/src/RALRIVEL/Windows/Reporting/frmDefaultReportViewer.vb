@@ -84,7 +84,9 @@ Public Class frmDefaultReportViewer
         crvViewer.ReportSource = report
 
 
-        HideOptions()
+        If hidePreviewOption Then
+            HideOptions()
+        End If
         Me.ShowDialog()
     End Sub
 
