@@ -96,6 +96,7 @@ Public Class PrintSettings : Inherits OutputSettings : Implements IPrintSettings
     ''' </summary>
     Public Function ShowPrintDialog() As DialogResult Implements IPrintSettings.ShowPrintDialog
         Dim dialog As New PrintDialog
+        Try
         dialog.PrinterSettings = New PrinterSettings
         dialog.AllowPrintToFile = False
         dialog.AllowSelection = False
@@ -126,9 +127,10 @@ Public Class PrintSettings : Inherits OutputSettings : Implements IPrintSettings
             m_Collate = dialog.PrinterSettings.Collate
         End If
 
-        dialog.Dispose()
-
         Return result
+        Finally
+            dialog.Dispose()
+        End Try
     End Function
 
 End Class
