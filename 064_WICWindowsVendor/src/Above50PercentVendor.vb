@@ -124,12 +124,12 @@ Public Class Above50PercentVendor
         End If
 
         If criteria.VendorName IsNot Nothing Then
-            ' The listed characters are replaced with ChrW(0), and single quotes are doubled
+            ' The listed characters are removed, and single quotes are doubled
             ' so the name stays inside the quoted literal. The % on both sides matches the
             ' text anywhere in the name. An empty string still adds a clause.
             invalidPart = "!@#$%^&*(){}[]""_+<>?/"
             For Each c As Char In invalidPart.ToCharArray
-                criteria.VendorName = criteria.VendorName.Replace(c, ChrW(0))
+                criteria.VendorName = criteria.VendorName.Replace(c.ToString, "")
             Next
             criteria.VendorName = criteria.VendorName.Replace("'", "''")
             If View.RowFilter.Trim.Length > 0 Then
@@ -164,9 +164,10 @@ Public Class Above50PercentVendor
             Next
             ' Anything past five characters gets a hyphen after the fifth, e.g. "123456789"
             ' becomes "12345-6789". The trailing % makes this a prefix match.
-            If Len(criteria.Zip) > 5 Then
+            If Len(criteria.Zip) > 5 AndAlso Mid(criteria.Zip, 6, 1) <> "-" Then
                 criteria.Zip = Mid(criteria.Zip, 1, 5) + "-" + Mid(criteria.Zip, 6, Len(criteria.Zip) - 5)
             End If
+            criteria.Zip = criteria.Zip.Replace("'", "''")
             If View.RowFilter.Trim.Length > 0 Then
                 View.RowFilter = View.RowFilter + " AND ZIP Like '" + criteria.Zip + "%'"
             Else
