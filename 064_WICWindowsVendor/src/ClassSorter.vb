@@ -72,15 +72,15 @@ Public Class ClassSorter
             ' sorts before "Banana".
             If x.GetType.GetProperty(comparer).PropertyType.Name = GetType(String).Name Then
                 ' ***** For String Types ignore case
-                xIComparable = CType(xIComparable.ToString.ToUpper, System.IComparable)
-                yIComparable = CType(yIComparable.ToString.ToUpper, System.IComparable)
+                If xIComparable IsNot Nothing Then xIComparable = CType(xIComparable.ToString.ToUpper, System.IComparable)
+                If yIComparable IsNot Nothing Then yIComparable = CType(yIComparable.ToString.ToUpper, System.IComparable)
             End If
 
             ' ***** Return the Comparison
             If Me.sortDirection = cSortDirection.Descending Then
-                Return yIComparable.CompareTo(xIComparable)
+                Return System.Collections.Comparer.Default.Compare(yIComparable, xIComparable)
             Else
-                Return xIComparable.CompareTo(yIComparable)
+                Return System.Collections.Comparer.Default.Compare(xIComparable, yIComparable)
             End If
         Catch ex As Exception
             Throw ex
