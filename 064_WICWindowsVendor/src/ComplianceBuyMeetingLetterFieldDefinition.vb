@@ -16,6 +16,7 @@ Public Class ComplianceBuyMeetingLetterFieldDefinition
     ''' </summary>
     Public Sub New(ByVal Data As DRALENIA.BPDS.BusinessObjectCollection)
 
+        Me.DataSource = Data
         Me.FieldMappings.Add(New MailMergeFieldMapping("FirstDateOfUse", "FirstDateOfUse"))
         Me.FieldMappings.Add(New MailMergeFieldMapping("NumberOfChecksWithViolations", "NumberOfChecksWithViolations"))
         Me.FieldMappings.Add(New MailMergeFieldMapping("AmountOfChecks", "AmountOfChecks"))
