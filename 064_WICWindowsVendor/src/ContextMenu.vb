@@ -36,6 +36,7 @@ Public Class ContextMenu
         Catch ex As System.Exception
             Throw ex
         Finally
+            mthfrmDefaultPrinters.Dispose()
             mthfrmDefaultPrinters = Nothing
             settingsManager = Nothing
         End Try
@@ -99,6 +100,7 @@ Public Class ContextMenu
             Throw exThrown
         Finally
             oTranslator = Nothing
+            oFrmSetPassword.Dispose()
             oFrmSetPassword = Nothing
         End Try
 
