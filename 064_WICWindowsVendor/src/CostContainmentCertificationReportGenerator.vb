@@ -439,6 +439,7 @@ Public Class CostContainmentCertificationReportGenerator
             Row = Row + 1
             Rng = DirectCast(sheet.Rows(Row1, Type.Missing), Excel.Range)
             Rng.Copy(Type.Missing)
+            Rng = DirectCast(sheet.Rows(Row, Type.Missing), Excel.Range)
             sheet.Paste(Rng, Type.Missing)
 
             'Food Instrument Type ID
