@@ -340,8 +340,8 @@ Public Class CostNeutralityReportGenerator
             .Range("RunDate").Value = Today.ToShortDateString
             Dim initialRow As Integer = 7 ' The last row of the template
             Dim data As Object(,) = ConvertFoodInstrumentTypeItemDescriptionData()
-            ' Data is written only when the upper bound is above 0.
-            If data.GetUpperBound(0) > 0 Then
+            ' Data is written only when the array has at least one row.
+            If data.GetUpperBound(0) >= 0 Then
                 Dim cell As Excel.Range = .Cells(initialRow, 1)
                 cell = cell.Resize(data.GetUpperBound(0) + 1, _
                                    data.GetUpperBound(1) + 1)
@@ -387,6 +387,7 @@ Public Class CostNeutralityReportGenerator
                     currentCell.Copy()
                     lastCell = .Rows(row)
                     .Paste(lastCell)
+                    If row <> modelRow Then .Range("B" & CStr(row) & ":G" & CStr(row)).Value = Nothing
 
                     ' Outcome text for the row goes in the merged K:N block, addressed by its K
                     ' cell.
@@ -511,6 +512,7 @@ Public Class CostNeutralityReportGenerator
 
                 Dim data As DataView
                 data = SelectData(filter)
+                foodInstrumentTypeItemDescription = String.Empty
                 For Each rowView As DataRowView In data
                     above50PercentVendor = rowView("Above50PercentVendor")
                     foodInstrumentTypeSummary = rowView("FoodInstrumentType")
@@ -542,7 +544,7 @@ Public Class CostNeutralityReportGenerator
                     ' The t-statistic is computed only on the second of two adjacent rows with the
                     ' same type. The other slot keeps whatever the last row of that kind set, so
                     ' each type should come as one "Y" row and one other row, next to each other.
-                    ' The break value is not reset between groups.
+                    ' The break value is reset at the start of each group.
                     If foodInstrumentTypeSummary = foodInstrumentTypeItemDescription Then
                         ' Compute t-statistic
                         firstSummand = firstSampleStandardError * firstSampleStandardError / IIf(firstSampleRedeem = 0, 1, firstSampleRedeem)
@@ -562,9 +564,10 @@ Public Class CostNeutralityReportGenerator
 
                             .Range("A" & CStr(updateRow)).Value = foodInstrumentTypeSummary
                             Dim currentCell As Excel.Range = .Range("A" & CStr(updateRow))
+                            mToolTip = String.Empty
                             CreateHyperLink(currentCell)
-                            ' mToolTip is whatever the last CreateHyperLink call stored. If no
-                            ' match was found there, the previous type's text is reused. The "..."
+                            ' mToolTip is whatever this CreateHyperLink call stored. If no
+                            ' match was found there, it stays empty. The "..."
                             ' line breaks become commas, so "Milk...", "Eggs..." becomes "Milk,
                             ' Eggs, ".
                             .Range("B" & CStr(updateRow)).Value = Replace(mToolTip, "..." & vbCrLf, ", ", 1, -1, CompareMethod.Text)
