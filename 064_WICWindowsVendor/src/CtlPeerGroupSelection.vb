@@ -6,6 +6,7 @@ Public Class ctlPeerGroupSelection
     Inherits AppWizUserControlBase
 
     Private mMatchingDS As New DataSet
+    Private mLoadingPeerGroups As Boolean
 
     Private Sub ctlPeerGroupSelection_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
@@ -102,19 +103,22 @@ Public Class ctlPeerGroupSelection
         'Populate peer group combo.
         Me.cboPeerGroups.DisplayMember = "PeerGroupName"
         Me.cboPeerGroups.ValueMember = "PeerGroup"
-        ' Binding the table selects its first row and raises SelectedIndexChanged, so that row's
-        ' code is already written to the vendor before the suggestion is applied.
+        ' Binding the table selects its first row and raises SelectedIndexChanged; the handler
+        ' ignores changes made while loading, so only the final selection reaches the vendor.
+        mLoadingPeerGroups = True
         Me.cboPeerGroups.DataSource = mMatchingDS.Tables(0)
         ' FindString is a case-insensitive prefix match and returns -1 when nothing matches, as
         ' when no suggestion was made; -1 clears the selection and the change handler returns
         ' early.
         Me.cboPeerGroups.SelectedIndex = cboPeerGroups.FindString(Me.lblSuggestedPeerGroup.Text)
+        mLoadingPeerGroups = False
+        If Me.cboPeerGroups.SelectedIndex >= 0 Then cboPeerGroups_SelectedIndexChanged(Me.cboPeerGroups, EventArgs.Empty)
 
     End Sub
 
     Private Sub cboPeerGroups_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPeerGroups.SelectedIndexChanged
 
-        If Me.cboPeerGroups.SelectedIndex < 0 Then Exit Sub
+        If mLoadingPeerGroups OrElse Me.cboPeerGroups.SelectedIndex < 0 Then Exit Sub
 
         ' The row index equals the combo index only because the combo is bound to this table in
         ' its stored order; column 2 holds the group's count.
