@@ -24,15 +24,17 @@ Public Class DataGridMaskedEditColumn : Inherits System.Windows.Forms.DataGridCo
     ''' </summary>
     Protected Overrides Sub Abort(ByVal rowNum As Integer)
         Me.isEditing = False
+        customDateTimePicker1.Bounds = Rectangle.Empty
         RemoveHandler customDateTimePicker1.ValueChanged, AddressOf Me.TimePickerValueChanged
         Invalidate()
     End Sub
 
     ''' <summary>
-    ''' Always returns True. If the value was never changed nothing is written, and a failed
-    ''' write is ignored.
+    ''' Returns True unless the write fails. If the value was never changed nothing is written,
+    ''' and a failed write returns False and leaves the edit open.
     ''' </summary>
     Protected Overrides Function Commit(ByVal dataSource As System.Windows.Forms.CurrencyManager, ByVal rowNum As Integer) As Boolean
+        Dim editBounds As Rectangle = customDateTimePicker1.Bounds
         ' Empty bounds hide the editor even though Visible stays True.
         customDateTimePicker1.Bounds = Rectangle.Empty
         RemoveHandler customDateTimePicker1.ValueChanged, AddressOf Me.TimePickerValueChanged
@@ -44,6 +46,9 @@ Public Class DataGridMaskedEditColumn : Inherits System.Windows.Forms.DataGridCo
             Dim o As Object = customDateTimePicker1.Value
             SetColumnValueAtRow(dataSource, rowNum, o)
         Catch
+            customDateTimePicker1.Bounds = editBounds
+            Me.isEditing = True
+            Return False
         End Try
         Invalidate()
         Return True
