@@ -32,7 +32,7 @@ Public Class frmAbove50PercentVendors
 
     Private Declare Function GetSystemMenu Lib "user32" (ByVal hWnd As IntPtr, ByVal bRevert As Boolean) As IntPtr
     Private Declare Function GetMenuItemCount Lib "user32" (ByVal hMenu As IntPtr) As Integer
-    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Long) As IntPtr
+    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Integer) As IntPtr
     Private Declare Function DrawMenuBar Lib "user32" (ByVal hwnd As System.IntPtr) As Boolean
 
     ''' <summary>
@@ -81,6 +81,7 @@ Public Class frmAbove50PercentVendors
         ' for Alt+F4.
         DisableCloseButton(Me.Handle)
 
+        mBlockingEntry = True
         LoadCounty()
         LoadCity()
         LoadStoreType()
@@ -646,6 +647,10 @@ Public Class frmAbove50PercentVendors
         If Not mBlockingEntry Then
             '--- Clear search data, apply the filter for above-50% searching
             'and update the list of available vendors.
+            Do While bwRegularVendorsWorker.IsBusy
+                Application.DoEvents()
+            Loop
+
             mBlockingEntry = True
 
             ClearCriteria()
@@ -655,7 +660,7 @@ Public Class frmAbove50PercentVendors
             Dim dataCriteria As New Above50PercentVendor.DataCriteria(False)
             dataCriteria.CalculatedAbove50PercentVendor = chkAbove50PercentWicSales.Checked
 
-            mDataCriteria.CalculatedAbove50PercentVendor = chkAbove50PercentWicSales.Checked
+            mDataCriteria = dataCriteria
 
             bwRegularVendorsWorker.RunWorkerAsync(dataCriteria)
 
@@ -801,8 +806,8 @@ Public Class frmAbove50PercentVendors
         txtVendorID.Text = String.Empty
         txtVendor.Text = String.Empty
         txtStampNbr.Text = String.Empty
-        cboCounty.SelectedValue = 0
-        cboCity.SelectedValue = 0
+        cboCounty.SelectedValue = ""
+        cboCity.SelectedValue = ""
         txtZIP.Text = String.Empty
         cboStoreType.SelectedValue = 0
         cboPeerGroup.SelectedValue = 0
