@@ -569,14 +569,12 @@ Public Class frmChecksApprovedAdjustedPayAmount
                 End If
 
                 ' Load seeds Checks with one blank check whose FoodIntrumentId is 0. The first
-                ' grid row replaces that placeholder instead of being appended after it. Its id is
-                ' never 0 after that, because a zero id was rejected above, so every later row is
-                ' added.
-                If Me.mFoodCheckBundle.Checks(0).FoodIntrumentId = 0 Then
-                    Me.mFoodCheckBundle.Checks(0) = ReturnedCheck
-                Else
-                    Me.mFoodCheckBundle.Checks.Add(ReturnedCheck)
+                ' grid row starts a new list, dropping that placeholder and any checks from an
+                ' earlier attempt, and every later row is added after it.
+                If i = 0 Then
+                    Me.mFoodCheckBundle.Checks = New WIC.Vendor.ReturnedChecks
                 End If
+                Me.mFoodCheckBundle.Checks.Add(ReturnedCheck)
 
                 ReturnedCheck = Nothing
             Next
@@ -592,6 +590,7 @@ Public Class frmChecksApprovedAdjustedPayAmount
             ' The letter dialog is modal. The form returns OK however the letter dialog is closed.
             Letter = New frmSendLetters(Me.mOccurence, mVendorInfo, WIC.Vendor.VendorLetterTypeEnum.ReturningChecks, LetterWindowTitle, mFoodCheckBundle)
             Letter.ShowDialog()
+            Letter.Dispose()
             DialogResult = DialogResult.OK
 
         Catch ex As Exception
