@@ -86,7 +86,7 @@ Public Class frmClaimRescinded
 
             If lblTotalDueAmount.Text = String.Empty Then
                 BrokenRules.Add(Rule.LevelTypeEnum.Halt, "There is no Amount to Rescind", "", CStr(umeAmount.Tag))
-                ' Leaves before the amount checks, which convert the total text with CInt. The
+                ' Leaves before the amount checks, which convert the total text with CDec. The
                 ' Finally block still throws the rule.
                 Exit Sub
             End If
@@ -94,7 +94,7 @@ Public Class frmClaimRescinded
             ' Rejects zero as well as negative amounts.
             If (Not umeAmount.Value > 0) Then
                 BrokenRules.Add(Rule.LevelTypeEnum.Halt, rm.GetString(10032).Replace("{Control Label}", lblAmountAssessed.Text), "", CStr(umeAmount.Tag))
-            ElseIf umeAmount.Value > CInt(lblTotalDueAmount.Text) Then
+            ElseIf umeAmount.Value > CDec(lblTotalDueAmount.Text) Then
                 BrokenRules.Add(Rule.LevelTypeEnum.Halt, "Amount entered must be less than the Total Due", "", CStr(umeAmount.Tag))
             End If
 
