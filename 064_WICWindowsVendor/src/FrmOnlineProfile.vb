@@ -407,7 +407,7 @@ Public Class FrmOnlineProfile
         Me.Cursor = Cursors.WaitCursor
 
         Try
-            BindingContext.Item(mWorkingOnlineProfileDS).EndCurrentEdit()
+            BindingContext.Item(mWorkingOnlineProfileDS.OnlineProfile).EndCurrentEdit()
 
             Verify()
 
