@@ -132,7 +132,6 @@ Public Class LetterMailMergeGenerator
             ' the two address lookups.
             SelectLetter(VendorLetterType, VendorInfo, vendorLetterItems, TrmDisq, trainingScheduledItem)
 
-            VendorLetterCount = VendorLetterCount + VendorLetterCount
             i += 1
 
         Next
@@ -599,6 +598,7 @@ Public Class LetterMailMergeGenerator
         Dim amount As Double
         Dim NoOfViolation As Integer
         For Each VL As VendorLetterItem In VendorLetterItems
+            amount = 0
             VL.OutputFileName = sb.ToString()
             VL.TemplateFileName = ComplianceBuyMeeting
             VL.Vendor = mVendorInfo.Vendor.TradeName
@@ -1116,7 +1116,7 @@ Public Class LetterMailMergeGenerator
 
 
             If ViolationList IsNot Nothing AndAlso ViolationList.Count > 0 Then
-                ViolationList.AddRange(SanctionList.Split(CChar(vbCr)))
+                ViolationList.AddRange(SanctionList.Split(New Char() {CChar(vbCr)}, StringSplitOptions.RemoveEmptyEntries))
                 ViolationList.Sort()
                 SanctionList = String.Join(vbCrLf, ViolationList.ToArray)
             End If
