@@ -142,7 +142,7 @@ Public Class frmVendorCertificationSteps
         End If
 
         ' Do not edit old rows if no permission
-        If e.RowIndex < dgvActivities.RowCount - 1 And e.RowIndex < mLastRowFromDatabase And Not ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Delete, FeatureTypeEnum.AuthorizationStepsList) Then
+        If e.RowIndex < dgvActivities.RowCount - 1 And e.RowIndex < mLastRowFromDatabase And Not ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Write, FeatureTypeEnum.AuthorizationStepsList) Then
             MsgBox("You do not have sufficient permission to edit authorization steps entries. Please contact your supervisor.", MsgBoxStyle.Exclamation, Me.Text)
             btnCancel.Focus()
             Exit Sub
@@ -298,7 +298,7 @@ Public Class frmVendorCertificationSteps
                     dgvActivities.Rows(i).Cells(colActive.Index).Value = False
 
                     dgvActivities.Rows(i).Cells(colPriority.Index).ReadOnly = True
-                    mVendorCertificationStepsDS.CertificationSteps.Item(i).AcceptChanges()
+                    CType(dgvActivities.Rows(i).DataBoundItem, DataRowView).Row.AcceptChanges()
 
                 End If
             End If
@@ -519,8 +519,8 @@ Public Class frmVendorCertificationSteps
                                         Continue For
                                     End If
                                 End If
-                                If Not IsDBNull(dgvActivities.CurrentRow.Cells(colEvents.Index).Value) AndAlso Not IsNothing(dgvActivities.CurrentRow.Cells(colEvents.Index).Value) Then
-                                    If Not IsDBNull(dgvActivities.CurrentRow.Cells(colFollowup.Index).Value) AndAlso Not IsNothing(dgvActivities.CurrentRow.Cells(colFollowup.Index).Value) Then
+                                If Not IsDBNull(dgvActivities.Rows(nRow).Cells(colEvents.Index).Value) AndAlso Not IsNothing(dgvActivities.Rows(nRow).Cells(colEvents.Index).Value) Then
+                                    If Not IsDBNull(dgvActivities.Rows(nRow).Cells(colFollowup.Index).Value) AndAlso Not IsNothing(dgvActivities.Rows(nRow).Cells(colFollowup.Index).Value) Then
                                         ruleList.Add(Rule.LevelTypeEnum.Error, _
                                               "Only an " & colEvents.HeaderText & " or only a " & colFollowup.HeaderText & " may be selected.", _
                                               "", dgvActivities.Tag)
