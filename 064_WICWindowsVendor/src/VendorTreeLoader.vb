@@ -148,11 +148,12 @@ Public Class VendorTreeLoader
                 If aTreeNode.NodeInfo.TypeId = OccurenceTypeEnum.Audit Then
                     Return aTreeNode
                 Else
-                    FindAuditNodes(aTreeNode)
+                    Dim found As WicTreeNode = FindAuditNodes(aTreeNode)
+                    If found IsNot Nothing Then Return found
                 End If
             Next
         End If
-        Return aTreeNode
+        Return Nothing
     End Function
 
 
