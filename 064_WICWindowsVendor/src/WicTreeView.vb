@@ -319,6 +319,7 @@ Public Class WicTreeView
         If Not mRootNodes Is Nothing Then
             mRootNodes.Clear()
         End If
+        mInitialApplicantFound = False
     End Sub
 
     ''' <summary>
@@ -333,8 +334,8 @@ Public Class WicTreeView
         Dim eventNode As New WicTreeNode(VendorEvent, RootNode, Me.NodeIndex)
         VendorTreeLoader.AddToIndex(NodeIndex, VendorEvent.EventId, eventNode)
 
-        ' mInitialApplicantFound is never reset, not even by Clear, so only the first TypeId 1
-        ' event added to this control instance gets the flag.
+        ' mInitialApplicantFound is reset only by Clear, so only the first TypeId 1 event
+        ' added since the last Clear gets the flag.
         If mInitialApplicantFound = False And eventNode.NodeInfo.TypeId = 1 Then
 
             mInitialApplicantFound = True
@@ -390,8 +391,8 @@ Public Class WicTreeView
                 Dim wtPeriodNode As WicTreeNode
                 wtPeriodNode = Me.AddEventToRootNode(nd.Node, VendorEvent)
                 ' The event goes under every period whose range holds its start date, and
-                ' LastNewNode is its node under the latest-starting one. If no period holds
-                ' the date, cr stays Nothing and the next line throws.
+                ' LastNewNode is its node under the latest-starting one. An event that no
+                ' period holds stays in the events but gets no node.
                 If cr Is Nothing OrElse nd.StartDate > cr.StartDate Then
 
                     cr = nd
@@ -399,6 +400,9 @@ Public Class WicTreeView
                 End If
             End If
         Next
+        If cr Is Nothing Then
+            Return
+        End If
         cr.Node.ExpandAll()
         Colorize(VendorEvent.EventId)
     End Sub
@@ -425,7 +429,7 @@ Public Class WicTreeView
             For indx = 0 To NodeIndex.Item(mCurrentNode.NodeInfo.NodeId).Count - 1
                 Dim mnode As WicTreeNode = NodeIndex.Item(mCurrentNode.NodeInfo.NodeId).Item(indx)
 
-                If Not mnode.HasChildWithID(followupActivity.FollowupActivityId) Then
+                If mnode.NodeInfo.TreeNodeType = mCurrentNode.NodeInfo.TreeNodeType AndAlso Not mnode.HasChildWithID(followupActivity.FollowupActivityId) Then
                     newNode = Me.AddToNode(mnode, followupActivity)
                     If newNode.NodeInfo.NodeDate > LastNewNode.NodeInfo.NodeDate Then
                         LastNewNode = newNode
