@@ -560,7 +560,7 @@ Public Class ctlComplianceBuyCheckReturndDetail
                             If tempSerialNo = Me.umeCheckNumber.Text.Trim Then
                                 errors.Add _
                                 (Rule.LevelTypeEnum.Error_, _
-                                         ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.GeneralInstanceDoesNotExist).Replace("{Control}", "Benefit Number"), _
+                                         ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.General_GeneralNotUnique).Replace("{control}", "Benefit Number"), _
                                          "", _
                                          "CheckNumber1")
                                 Exit For
@@ -1040,6 +1040,7 @@ Public Class ctlComplianceBuyCheckReturndDetail
                                 ' activity'
                                 If Not Me.mHasFollowupActivityOriginalViolationTypeCodes Is Nothing AndAlso _
                                         Me.mHasFollowupActivityOriginalViolationTypeCodes.Contains(CStr(.Cells("ColViolationTypeId").Value)) Then
+                                    e.Cancel = True
                                     MsgBox("This violation has followup activities. It can not be modified!", MsgBoxStyle.Exclamation, Me.ParentForm.Text)
                                     Return
                                 End If
