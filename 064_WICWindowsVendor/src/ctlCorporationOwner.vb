@@ -58,12 +58,11 @@ Public Class ctlCorporationOwner
                 ' Starts with no parent chosen; Verify reports an error until one is picked.
                 .SelectedIndex = -1
             End With
-
-            'Connect the selected index changed
-            AddHandler cboCorporateParent.SelectedIndexChanged, AddressOf cboCorporateParent_SelectedIndexChanged
         Catch ex As Exception
             CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
         Finally
+            'Connect the selected index changed
+            AddHandler cboCorporateParent.SelectedIndexChanged, AddressOf cboCorporateParent_SelectedIndexChanged
             localMunicipalities = Nothing
             localCache = Nothing
         End Try
@@ -112,7 +111,7 @@ Public Class ctlCorporationOwner
             Else
                 cboCorporateParent.Enabled = True
                 btnAdd.Enabled = True
-                btnEdit.Enabled = True
+                btnEdit.Enabled = (cboCorporateParent.SelectedIndex <> -1)
             End If
 
         Catch ex As Exception
@@ -162,6 +161,7 @@ Public Class ctlCorporationOwner
         Try
 
             If cboCorporateParent.SelectedIndex > -1 Then
+                btnEdit.Enabled = (mWizardMode <> FormModeTypeEnum.Browse)
                 'create a filter for corporate parent for our selected corporate parent
                 mFilters.Add(New Filter("CorporateParentId", OperatorType.Equal, CStr(cboCorporateParent.SelectedValue)), ComparerType.And)
 
@@ -273,7 +273,7 @@ Public Class ctlCorporationOwner
             Else
                 cboCorporateParent.Enabled = True
                 btnAdd.Enabled = True
-                btnEdit.Enabled = True
+                btnEdit.Enabled = (cboCorporateParent.SelectedIndex <> -1)
             End If
         Catch ex As Exception
             CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
