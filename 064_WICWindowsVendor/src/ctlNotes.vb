@@ -173,9 +173,8 @@ Public Class ctlNotes
                 For Each staffMember In staffMembers
                     If VendorNotes(index).UserId = staffMember.UserProfileId Then
                         VendorNotes(index).UserName = staffMember.Name
-                        ' Only notes with a matching staff member get a name and a date without
-                        ' its time. Unmatched notes keep their time of day.
-                        VendorNotes(index).CreateDate = VendorNotes(index).CreateDate.Date
+                        ' Only notes with a matching staff member get a name. The grid column
+                        ' format shows the date alone, so the stored time of day is kept.
 
                         Exit For
                     End If
@@ -406,7 +405,8 @@ Public Class ctlNotes
 
             Return loUserProfiles
         Catch ex As Exception
-            ' On failure the dialogs receive Nothing as their staff list, and no error is shown.
+            ' On failure the error is reported and the dialogs receive Nothing as their staff list.
+            HandleException(ex)
             Return Nothing
 
         Finally
