@@ -231,8 +231,8 @@ Public Class ctlOwnershipStructure
 
                 mVendorInfo.Vendor.OtherOwnershipStructureId = newOtherOwnershipStructure.OtherOwnershipStructureId
             Else
-                ' A matching description takes its id from the selected list entry.
-                mVendorInfo.Vendor.OtherOwnershipStructureId = CType(cboOther.SelectedValue, Integer)
+                ' A matching description takes its id from the matching list entry.
+                mVendorInfo.Vendor.OtherOwnershipStructureId = mOtherOwnershipStructures(i).OtherOwnershipStructureId
             End If
         Catch ex As Exception
             CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
