@@ -70,7 +70,7 @@ Public Class ctlParticipantInfo
         lblParticipantIDVal.Text = .StateWicId
         txtParticipantFirstName.Text = .FirstName
         txtParticipantLastName.Text = .LastName
-        uccDateofBirth.Value = .DateOfBirth
+        uccDateofBirth.Value = IIf(.DateOfBirth = Date.MinValue, DBNull.Value, .DateOfBirth)
         ' The category must be set before the representative names. Setting it raises
         ' SelectedIndexChanged, which clears and disables those boxes for categories other than
         ' infant and child.
