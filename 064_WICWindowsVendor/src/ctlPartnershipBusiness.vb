@@ -99,6 +99,24 @@ Public Class ctlPartnershipBusiness
                     umeTelephoneNo.Value = mVendorInfo.Vendor.Telephone
                     umeFaxNumber.Value = mVendorInfo.Vendor.FaxNumber
                     txtEmail.Text = mVendorInfo.Vendor.Email
+
+                    Dim rows() As dsAddressesAndContacts.AddressesRow
+                    rows = CType(mVendorInfo.Vendor.AddressesAndContacts.Addresses.Select("AddressType = 'Phys'"), dsAddressesAndContacts.AddressesRow())
+                    If rows.Length > 0 Then
+                        txtAddress1.Text = rows(0)("Address1").ToString
+                        txtAddress2.Text = rows(0)("Address2").ToString
+                        txtCity.Text = rows(0)("City").ToString
+                        umeZip.Value = rows(0)("ZIPCode").ToString
+                    End If
+
+                    Dim contactsrow() As dsAddressesAndContacts.ContactsRow
+                    contactsrow = CType(mVendorInfo.Vendor.AddressesAndContacts.Contacts.Select("ContactType = 'WICContact'"), dsAddressesAndContacts.ContactsRow())
+                    If contactsrow.Length > 0 Then
+                        txtTitle.Text = contactsrow(0)("Title").ToString
+                        txtSalutation.Text = contactsrow(0)("Salutation").ToString
+                        txtFirstName.Text = contactsrow(0)("FirstName").ToString
+                        txtLastName.Text = contactsrow(0)("LastName").ToString
+                    End If
                 End If
             End If
 
