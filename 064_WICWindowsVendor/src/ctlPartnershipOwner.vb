@@ -54,18 +54,18 @@ Public Class ctlPartnershipOwner
                         lvi.SubItems.Add(owner.Address1 + " " + owner.Address2)
                         lvi.SubItems.Add(owner.City)
 
-                        ' Only a value with no hyphen is reformatted, and it must parse as a
-                        ' number or the cast throws. For example, 123456789 is shown as
-                        ' 12345-6789. An empty value, or one that already has a hyphen, is shown
+                        ' Only a nine-character value with no hyphen is reformatted, and it must
+                        ' parse as a number or the cast throws. For example, 123456789 is shown as
+                        ' 12345-6789. Any other value is shown
                         ' as stored.
-                        If owner.ZipCode.Length > 0 And owner.ZipCode.IndexOf("-") = -1 Then
-                            lvi.SubItems.Add(CType(owner.ZipCode, Double).ToString("#####-####"))
+                        If owner.ZipCode.Length = 9 And owner.ZipCode.IndexOf("-") = -1 Then
+                            lvi.SubItems.Add(CType(owner.ZipCode, Double).ToString("00000-0000"))
                         Else
                             lvi.SubItems.Add(owner.ZipCode)
                         End If
                         If owner.Telephone.Length > 0 And owner.Telephone.IndexOf("-") = -1 Then
                             ' For example, 5551234567 is shown as 555-123-4567.
-                            lvi.SubItems.Add(CType(owner.Telephone, Double).ToString("###-###-####"))
+                            lvi.SubItems.Add(CType(owner.Telephone, Double).ToString(CStr(IIf(owner.Telephone.Length = 7, "###-####", "###-###-####"))))
                         Else
                             lvi.SubItems.Add(owner.Telephone)
                         End If
@@ -188,6 +188,7 @@ Public Class ctlPartnershipOwner
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         End Try
+        frmOwnerInfo.Dispose()
 
         Me.Cursor = Cursors.Default
 
