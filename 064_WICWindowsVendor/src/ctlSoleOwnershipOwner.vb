@@ -74,7 +74,7 @@ Public Class ctlSoleOwnershipOwner
                 mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Information, lResourceManager.GetString(10032D).Replace("{Control Label}", lblFirstName.Text), String.Empty, CStr(txtFirstName.Tag))
             End If
 
-            If (txtLastName.Text = String.Empty) Then
+            If (txtLastName.Text.Trim() = String.Empty) Then
                 mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Information, lResourceManager.GetString(10032D).Replace("{Control Label}", lblLastName.Text), String.Empty, CStr(txtLastName.Tag))
             End If
             If (txtMailingAddress.Text.Trim() = String.Empty) Then
