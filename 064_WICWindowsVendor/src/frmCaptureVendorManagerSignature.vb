@@ -88,17 +88,17 @@ Public Class frmCaptureVendorManagerSignature
 #End Region
 #Region "Member Functions"
     Private Sub CheckEditMode()
-        ' Add mode always passes. View mode is always refused. Edit mode is refused only when a
-        ' signature already exists. Both callers catch the raised exception and stop their click
+        ' Add mode always passes. View mode is always refused. Edit mode is refused only when no
+        ' signature exists yet. Both callers catch the raised exception and stop their click
         ' handler.
         If FormMode = FormModeTypeEnum.View Then
             Dim errorFormMessage As String
             errorFormMessage = String.Format(ResourceManager.GetString(5109D), "add", Me.Text)
             Me.RaiseBusinessException(LevelTypeEnum.Error, errorFormMessage, "", "")
         ElseIf FormMode = FormModeTypeEnum.Edit Then
-            If Not Me.OldSignature Is Nothing Then ' if an old image exists, the Edit permission is illogical
+            If Me.OldSignature Is Nothing Then ' if no old image exists, this would add a signature
                 Dim errorFormMessage As String
-                errorFormMessage = String.Format(ResourceManager.GetString(5109D), "edit", Me.Text)
+                errorFormMessage = String.Format(ResourceManager.GetString(5109D), "add", Me.Text)
                 Me.RaiseBusinessException(LevelTypeEnum.Error, errorFormMessage, "", "")
 
             End If
@@ -358,14 +358,12 @@ Public Class frmCaptureVendorManagerSignature
 
                     ResetDevice(Nothing)
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
+                    Me.Close()
                 Catch ex As Exception
                     HandleException(ex, Me.Text)
                 Finally
                     Cursor = Cursors.Default
                 End Try
-                ' This runs after the Finally block, so the dialog closes whether or not the save
-                ' succeeded.
-                Me.Close()
             Else
                 MyBase.RaiseBusinessException(LevelTypeEnum.Error, Messages.SignatureNotCollected, "", CStr(picSignature.Tag))
             End If
