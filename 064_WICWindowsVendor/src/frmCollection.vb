@@ -704,7 +704,7 @@ Public Class frmCollection
 
                 'if at bottom of list
 
-                If dgvSummary.CurrentRow.Index = dgvSummary.RowCount - 1 Then
+                If Not dgvSummary.CurrentRow Is Nothing AndAlso dgvSummary.CurrentRow.Index = dgvSummary.RowCount - 1 Then
 
                     ' Shift focus to Original Monitoring Date field only if it is visible and enabled.
                     If uccOriginalMonitoringDate.Visible And uccOriginalMonitoringDate.Enabled Then
@@ -722,7 +722,7 @@ Public Class frmCollection
 
             Case Keys.Up
                 '  if at row 0
-                If dgvSummary.CurrentRow.Index = 0 Then
+                If Not dgvSummary.CurrentRow Is Nothing AndAlso dgvSummary.CurrentRow.Index = 0 Then
                     btnCancel.Focus()
                 End If
         End Select
@@ -736,13 +736,13 @@ Public Class frmCollection
         Select Case e.KeyCode
             Case Keys.Down 'suppress pings up to top of list.
                 'if at bottom of list
-                If dgvSummary.CurrentRow.Index = dgvSummary.RowCount - 1 Then
+                If Not dgvSummary.CurrentRow Is Nothing AndAlso dgvSummary.CurrentRow.Index = dgvSummary.RowCount - 1 Then
                     e.Handled = True
                     e.SuppressKeyPress = True
                 End If
             Case Keys.Up
                 '  if at row 0
-                If dgvSummary.CurrentRow.Index = 0 Then
+                If Not dgvSummary.CurrentRow Is Nothing AndAlso dgvSummary.CurrentRow.Index = 0 Then
                     e.Handled = True
                     e.SuppressKeyPress = True
                 End If
