@@ -277,6 +277,7 @@ Public Class frmComplaint
                 If (cboComplaintType.Text <> String.Empty) And _
                         (lComplaintType.Description.Trim.ToUpper.Equals(cboComplaintType.Text.Trim.ToUpper)) Then
                     found = True
+                    If cboComplaintType.SelectedIndex = -1 Then cboComplaintType.SelectedValue = lComplaintType.ComplaintTypeId
                     Exit For
                 End If
             Next
