@@ -339,7 +339,7 @@ Public Class frmCompleteComplianceBuy
             ' SelectedValue is the ExternalId, because LoadRefData binds ValueMember to it.
             mInvestigationRecords.VendorInvestigation(0).InvestigationStatus = cboStatus.SelectedValue
             mInvestigationRecords.VendorInvestigation(0).ReferredOut = If(chkReferred.Checked, "Y", "N")
-            For iIndex As Integer = 0 To lstAgencies.SelectedIndices.Count - 1
+            For iIndex As Integer = 0 To If(chkReferred.Checked, lstAgencies.SelectedIndices.Count, 0) - 1
                 mReferral = mInvestigationRecords.VendorInvestigationReferrals.NewVendorInvestigationReferralsRow
                 mReferral.VendorInvestigationID = mParentId
                 ' ExternalID is resolved late-bound on the bound list item.
