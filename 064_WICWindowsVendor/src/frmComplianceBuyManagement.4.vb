@@ -366,8 +366,8 @@ Partial Public Class frmComplianceBuyManagement
                     Loop
                 End If
                 lastDate = lastDate.AddDays(-1)
-                If Month(CDate(uccFDTU.Value)) = 2 Then
-                    If Year(CDate(uccFDTU.Value)) Mod 4 = 0 Then
+                If Month(CDate(uccFDTU.Value)) = 2 AndAlso lastDate.Day <> DateTime.DaysInMonth(lastDate.Year, lastDate.Month) Then
+                    If DateTime.IsLeapYear(Year(CDate(uccFDTU.Value))) Then
                         lastDate = lastDate.AddDays(1)
                     Else
                         lastDate = lastDate.AddDays(2)
