@@ -751,7 +751,9 @@ _Exit:
 
                 Dim message As String = "The height measurement (" + InchesValue.ToString
                 Dim lAge As New Age
-                GetAge(mParticipant.Member.DateOfBirth, Today, lAge)
+                Dim lAgeDate As Date = Today
+                If uccMeasurementDate.Value IsNot System.DBNull.Value Then lAgeDate = CDate(uccMeasurementDate.Value)
+                GetAge(mParticipant.Member.DateOfBirth, lAgeDate, lAge)
 
                 If nupEighths.Text.Trim <> "0" Then
                     ' For example, 14 inches and 3 eighths produces "(14 3/8)", while 0 eighths
@@ -763,8 +765,8 @@ _Exit:
 
                 message = message & " falls below the lowest point on the growth grid.  Is the value correct?"
 
-                ' The warning threshold uses current age. At age 2 or older it is below 31 inches;
-                ' younger than 2 it is below 16 inches.
+                ' The warning threshold uses the age at the measurement date. At age 2 or older it is
+                ' below 31 inches; younger than 2 it is below 16 inches.
                 If lAge.Years >= 2 Then
                     If InchesValue < 31 Then
                         If MessageBox.Show(message, Me.Text, MessageBoxButtons.YesNo, _
