@@ -129,7 +129,9 @@ Public Class ctlIncomeHistory
             tvIncomeContacts.Nodes.Clear()
             imagelist.Images.Add(resManager.GetImage(ResourceManager.ImageList16.FilledFolder))
             imagelist.Images.Add(resManager.GetImage(ResourceManager.ImageList16.FilledNote))
+            Dim oldImageList As ImageList = Me.tvIncomeContacts.ImageList
             Me.tvIncomeContacts.ImageList = imagelist
+            If oldImageList IsNot Nothing AndAlso oldImageList IsNot imagelist Then oldImageList.Dispose()
             ' One root node heads all contacts, and it uses the folder image at index 0.
             If ((mHouseholdMembers IsNot Nothing) Or (mIncomeContacts IsNot Nothing)) Then
                 ParentNode = tvIncomeContacts.Nodes.Add(ParentNodeHeader)
