@@ -21,4 +21,17 @@ Public Class ReferralProgramsViewTests
         End Using
     End Sub
 
+    ''' <summary>Issue 143: the participant read back from a Referrals tab not yet shown (062 ctlReferrals, before its Load, as on
+    ''' a folder tab never opened) keeps her other program contacts (the tab's blank values cleared them).</summary>
+    <Fact>
+    Public Sub AReferralsTabNotYetShownLeavesTheParticipantsProgramContacts()
+        Using referrals As New WIC.Windows.Participant.ctlReferrals()
+            Dim participant As New WIC.Participant.Participant()
+            participant.OtherProgramContacts = New WIC.Participant.OtherProgramContacts()
+            referrals.Participant = participant
+
+            Assert.NotNull(referrals.Participant.OtherProgramContacts)
+        End Using
+    End Sub
+
 End Class
