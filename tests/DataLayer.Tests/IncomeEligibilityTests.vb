@@ -79,4 +79,17 @@ Public Class IncomeEligibilityTests
         Assert.Equal("30000003", Assert.Single(items.INCOMECONTACTADJUNCTIVEITEM).STATEWICID)
     End Sub
 
+    ''' <summary>Issue 143: Add Income Line Item (062 frmAddIncomeLineItem) with income viewed per month (INCOMEVIEWFREQ 12):
+    ''' semi-monthly pay counts 2 periods a month (it took biweekly's 2.15).</summary>
+    <Fact>
+    Public Sub ASemiMonthlyIncomeViewedPerMonthCountsTwoPeriods()
+        Using form As New WIC.Windows.Participant.frmAddIncomeLineItem()
+            form.IncomeItem = New IncomeItem()
+            form.Show()
+            DirectCast(form.Controls.Find("radsemimonthly", True).Single(), System.Windows.Forms.RadioButton).PerformClick()
+
+            Assert.Equal(2D, CDec(form.Controls.Find("txtNumberOfPeriods", True).Single().Text))
+        End Using
+    End Sub
+
 End Class
