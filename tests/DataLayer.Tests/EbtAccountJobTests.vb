@@ -164,4 +164,25 @@ Public Class EbtAccountJobTests
         Assert.Equal(0L, account.DataSet.EBTAccount(0).PhoneNumber)
     End Sub
 
+    ''' <summary>F7 EBT Account Balance report (062 frmEBTGenerateAccountBalanceReport): the benefit months and their items follow the
+    ''' issuance numbers, though the processor's balance rows come out of that order.</summary>
+    <Fact>
+    Public Sub TheBalanceReportsMonthsFollowTheIssuanceNumbersThoughTheRowsDoNot()
+        Dim balance As New WIC.Participant.dsEBTAccountBalance()
+        balance.CurrentRemainingBenefits.AddCurrentRemainingBenefitsRow("202", "02000", "3", "0", "0", "", "", "")
+        balance.CurrentRemainingBenefits.AddCurrentRemainingBenefitsRow("101", "02000", "2", "0", "0", "", "", "")
+        Dim sets As New Dictionary(Of String, List(Of WIC.FoodInstruments.EBTFoodSet)) From {
+            {"101", New List(Of WIC.FoodInstruments.EBTFoodSet) From {New WIC.FoodInstruments.EBTFoodSet With {.FOODCATEGORYCD = "02", .FOODSUBCATEGORYCD = "000", .FOODSUBCATDESCRIPTION = "Milk", .FIRSTUSEDATE = #1/1/2026#, .LASTUSEDATE = #1/31/2026#}}},
+            {"202", New List(Of WIC.FoodInstruments.EBTFoodSet) From {New WIC.FoodInstruments.EBTFoodSet With {.FOODCATEGORYCD = "02", .FOODSUBCATEGORYCD = "000", .FOODSUBCATDESCRIPTION = "Milk", .FIRSTUSEDATE = #2/1/2026#, .LASTUSEDATE = #2/28/2026#}}}}
+        Dim report As New WIC.FoodInstruments.dsEBTAccountBalanceRpt()
+        report.AccountBalance.AddAccountBalanceRow("30000001", "Evan Park, 30000011")
+
+        Using form As New WIC.Windows.Participant.frmEBTGenerateAccountBalanceReport()
+            form.ProcessRemaining(New DataView(balance.CurrentRemainingBenefits), report, sets, -1, New Dictionary(Of Date, Integer))
+        End Using
+
+        Assert.Equal({#1/31/2026#, #2/28/2026#}, report.MonthlyBalance.Select(Function(m) m.BenefitMonth))
+        Assert.Equal({2D, 3D}, report.Items.Select(Function(i) i.Qty))
+    End Sub
+
 End Class
