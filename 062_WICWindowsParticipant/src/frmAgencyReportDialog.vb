@@ -112,8 +112,8 @@ Public Class frmAgencyReportDialog
 
     ''' <summary>
     ''' Verify throws FormVerificationException when any rule is broken. The Catch handles it and
-    ''' DialogResult is never set, so the dialog stays open. The Generate methods catch their own
-    ''' exceptions, so a failure inside one still ends with DialogResult OK and the dialog closes.
+    ''' DialogResult is never set, so the dialog stays open. The Generate methods pass their
+    ''' exceptions on, so a failure inside one is handled here too and the dialog stays open.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
@@ -300,9 +300,7 @@ Public Class frmAgencyReportDialog
             End If
 
         Catch ex As Exception
-            ' Errors are shown here and not rethrown, so btnOK_Click still closes the dialog with
-            ' OK.
-            HandleException(ex, Me.Text)
+            Throw
         Finally
             reportParameters = Nothing
             reportList = Nothing
@@ -368,7 +366,7 @@ Public Class frmAgencyReportDialog
             End If
 
         Catch ex As Exception
-            HandleException(ex, Me.Text)
+            Throw
         Finally
             reportParameters = Nothing
             If Not reportList Is Nothing Then
@@ -442,7 +440,7 @@ Public Class frmAgencyReportDialog
             End If
 
         Catch ex As Exception
-            HandleException(ex, Me.Text)
+            Throw
         Finally
             printSettings = Nothing
             reportParameters = Nothing
