@@ -90,7 +90,7 @@ Public Class frmEBTViewSignature
             ' sender is this form, so the call is late-bound to its HandleException at run time.
             sender.HandleException(ex, Me.Text)
             Me.Close()
-            Me.Dispose()
+            If Not Me.Modal Then Me.Dispose()
         Finally
             Me.Cursor = Cursors.Default
         End Try
