@@ -70,7 +70,7 @@ Public Class frmEBTTransactionHistory
             Catch ex As Exception
                 sender.HandleException(ex, Me.Text)
                 Me.Close()
-                Me.Dispose()
+                If Not Me.Modal Then Me.Dispose()
             End Try
 
         Finally
