@@ -430,6 +430,7 @@ Public Class frmEBTFoodAdjWiz
                     ' The child form's constructor errors are read from its Exception property and
                     ' rethrown here, before the form is shown.
                     If Not foodCategoryForm.Exception Is Nothing Then
+                        foodCategoryForm.Dispose()
                         Throw foodCategoryForm.Exception
                     End If
                     foodCategoryForm.StartPosition = FormStartPosition.CenterParent
@@ -438,6 +439,7 @@ Public Class frmEBTFoodAdjWiz
                         foodCategoryForm.Dispose()
                     Else
                         If Not foodCategoryForm.Exception Is Nothing Then
+                            foodCategoryForm.Dispose()
                             Throw foodCategoryForm.Exception
                         End If
                         foodCategoryForm.Dispose()
@@ -457,6 +459,7 @@ Public Class frmEBTFoodAdjWiz
 
                     toIBCT = New frmEBTFoodAdjWiz_AddFormula(mParticipant)
                     If Not toIBCT.Exception Is Nothing Then
+                        toIBCT.Dispose()
                         Throw toIBCT.Exception
                     End If
                     If toIBCT.ShowDialog() = DialogResult.OK Then
@@ -464,6 +467,7 @@ Public Class frmEBTFoodAdjWiz
                         toIBCT.Dispose()
                     Else
                         If Not toIBCT.Exception Is Nothing Then
+                            toIBCT.Dispose()
                             Throw toIBCT.Exception
                         End If
                         toIBCT.Dispose()
@@ -482,6 +486,7 @@ Public Class frmEBTFoodAdjWiz
                     'Start ebt wizard
                     frmvoid = New Windows.FoodInstruments.frmEBTIssuancetoVoid
                     If Not frmvoid.Exception Is Nothing Then
+                        frmvoid.Dispose()
                         Throw frmvoid.Exception
                     End If
 
@@ -494,6 +499,7 @@ Public Class frmEBTFoodAdjWiz
                         frmvoid.Dispose()
                     Else
                         If Not frmvoid.Exception Is Nothing Then
+                            frmvoid.Dispose()
                             Throw frmvoid.Exception
                         End If
                         frmvoid.Dispose()
