@@ -870,6 +870,8 @@ Public Class frmEBTFoodAdjWiz_FormulaReplacement
         mdicDSRemoved_LDTU.Clear()
         mdicNewFood_LDTU.Clear()
         mdicNewFood_FDTU.Clear()
+        mlstLDTUThatNeedToBeReissued.Clear()
+        mNeedsToSendEBTData = False
 
         For Each clsb As clsBenefit In mList
             If clsb.Amount_Returned > 0 Then
