@@ -529,7 +529,7 @@ Partial Public Class frmHouseholdNew
                                 ' Entries already in the list are not added twice.
                                 ' numberOfEntries counts the entries added and sets the upper
                                 ' bound on the picker index accepted below.
-                                If resultsListItems.IndexOf(cityNameList) = -1 Then
+                                If (resultsListItems & "|").IndexOf("|" & cityNameList & "|") = -1 Then
                                     resultsListItems = resultsListItems & "|" & cityNameList
                                     listedCities.Add(citiesFoundIn)
                                     numberOfEntries = numberOfEntries + 1
