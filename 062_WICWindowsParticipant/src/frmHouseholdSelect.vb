@@ -398,6 +398,8 @@ Public Class frmHouseholdSelect
 
             ''get the selected row from the data grid
             Households = ServiceAgents.Instance.ParticipantServicesAgent().GetExistingHouseholds(mHouseholds(mSelectedIndex).HouseholdId, String.Empty)
+            ' The reloaded list holds only that household.
+            mSelectedIndex = 0
 
             ''set aHouseholdChanged = Households in order to save
 
