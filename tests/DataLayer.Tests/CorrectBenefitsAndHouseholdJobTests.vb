@@ -122,6 +122,35 @@ Public Class ChangeHouseholdIdJobTests
         End Using
     End Sub
 
+    ''' <summary>Select Existing Household lists the two households at her address; the second (the only one with an
+    ''' authorized representative) made the current row, her reason picked and OK move her there.</summary>
+    <Fact>
+    Public Sub OkMovesHerToTheHouseholdOfTheCurrentRow()
+        AddHousehold("10000004")
+        AddHousehold("10000005")
+        AddMember("20000004", "10000004", "Ann", Today.AddYears(-30), "P")
+        Exec("UPDATE HOUSEHOLD SET ADDRESS = '9 Birch Road' WHERE HOUSEHOLDID IN ('10000004', '10000005')")
+        Exec("UPDATE HOUSEHOLD SET AUTHREPFIRSTNAME = 'Rita', AUTHREPLASTNAME = 'Lee' WHERE HOUSEHOLDID = '10000005'")
+        Using window As New WIC.Windows.Participant.frmHouseholdSelect(), clock As New System.Windows.Forms.Timer()
+            window.StateWicId = "20000004"
+            window.Households = Instance.ParticipantServicesAgent().GetExistingHouseholds(String.Empty, "9 Birch Road")
+            window.Show()
+            CType(window.Controls.Find("dgHouseholdChangeHis", True).Single(), System.Windows.Forms.DataGrid).CurrentCell = New System.Windows.Forms.DataGridCell(1, 0)
+            CType(window.Controls.Find("cboReason", True).Single(), System.Windows.Forms.ComboBox).SelectedIndex = 0
+            clock.Interval = 200
+            AddHandler clock.Tick, Sub()
+                                       For Each open In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+                                           If open IsNot window Then open.Close()
+                                       Next
+                                   End Sub
+            clock.Start()
+            CType(window.Controls.Find("btnOK", True).Single(), System.Windows.Forms.Button).PerformClick()
+            clock.Stop()
+        End Using
+
+        Assert.Equal("10000005", Instance.ParticipantServicesAgent().GetParticipant("20000004").Member.HouseholdId)
+    End Sub
+
 End Class
 
 ''' <summary>
