@@ -151,6 +151,41 @@ Public Class ChangeHouseholdIdJobTests
         Assert.Equal("10000005", Instance.ParticipantServicesAgent().GetParticipant("20000004").Member.HouseholdId)
     End Sub
 
+    ''' <summary>Find Existing Household by address, then Cancel on the list of households found: the find dialog stays
+    ''' open for another search.</summary>
+    <Fact>
+    Public Sub CancellingTheHouseholdsFoundKeepsTheFindDialogOpen()
+        AddHousehold("10000006")
+        Exec("UPDATE HOUSEHOLD SET ADDRESS = '11 Cedar Court' WHERE HOUSEHOLDID = '10000006'")
+        Dim listCancelled As Boolean = False
+        Dim openAfterCancel As Boolean = False
+        Using find As New WIC.Windows.Participant.frmHouseholdFind(), clock As New System.Windows.Forms.Timer()
+            AddHandler find.Shown, Sub()
+                                       CType(find.Controls.Find("rdoAddress", True).Single(), System.Windows.Forms.RadioButton).Checked = True
+                                       find.Controls.Find("txtAddress", True).Single().Text = "11 Cedar Court"
+                                       find.BeginInvoke(New Action(AddressOf CType(find.Controls.Find("btnOK", True).Single(), System.Windows.Forms.Button).PerformClick))
+                                   End Sub
+            clock.Interval = 200
+            AddHandler clock.Tick, Sub()
+                                       For Each open In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+                                           If open IsNot find Then
+                                               If TypeOf open Is WIC.Windows.Participant.frmHouseholdSelect Then listCancelled = True
+                                               open.Close()
+                                           ElseIf listCancelled Then
+                                               openAfterCancel = find.Visible
+                                               find.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            clock.Start()
+            find.ShowDialog()
+            clock.Stop()
+        End Using
+
+        Assert.True(listCancelled)
+        Assert.True(openAfterCancel)
+    End Sub
+
 End Class
 
 ''' <summary>
