@@ -205,7 +205,7 @@ Public Class frmGenerateUnduplicatedReportedParticipationReportDialog
             End If
 
         Catch ex As Exception
-            CType(Me.ParentForm, BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             AddHandler cboGrantee.SelectedIndexChanged, AddressOf Me.cboGrantee_SelectedIndexChanged
             grantee = Nothing
@@ -308,7 +308,7 @@ Public Class frmGenerateUnduplicatedReportedParticipationReportDialog
             Me.cboAgency.SelectedIndex = -1
 
         Catch ex As Exception
-            CType(Me.ParentForm, BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             AddHandler cboAgency.SelectedIndexChanged, AddressOf Me.cboAgency_SelectedIndexChanged
             a = Nothing
@@ -353,7 +353,7 @@ Public Class frmGenerateUnduplicatedReportedParticipationReportDialog
             End If
 
         Catch ex As Exception
-            CType(Me.ParentForm, BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
+            HandleException(ex, Me.Text)
         Finally
             AddHandler cboAgency.SelectedIndexChanged, AddressOf Me.cboAgency_SelectedIndexChanged
             a = Nothing
