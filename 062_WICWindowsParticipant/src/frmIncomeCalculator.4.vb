@@ -306,7 +306,7 @@ Partial Public Class frmIncomeCalculator
         chkPendingProofOfIncome.Checked = mCurrentIncomeContact.IsPendingProof
         ' Loads the proofs recorded for this contact's own screen date.
         mAdjEligContact = LoadPreviousAdjEligContacts(mCurrentIncomeContact.StateWicId, mCurrentIncomeContact.ScreenDate.Date)
-        LoadAdjunctiveEligibilityOptionValues(mCurrentIncomeContact.StateWicId, mCurrentIncomeContact.ScreenDate.ToString("MM/dd/yyyy"), True, False, False)
+        LoadAdjunctiveEligibilityOptionValues(mCurrentIncomeContact.StateWicId, mCurrentIncomeContact.ScreenDate.Date, True, False, False)
 
 
         ' A household size of 0 means none was recorded, so the textbox keeps its value.
@@ -433,7 +433,7 @@ Partial Public Class frmIncomeCalculator
             If ScreenDate = Date.MinValue Then
                 ds = Instance.ParticipantServicesAgent().GetAdjEligContactByStateWicID(StateWicID)
             Else
-                ds = Instance.ParticipantServicesAgent().GetAdjEligContactByStateWicIDandScreenDate(StateWicID, ScreenDate.ToString("MM/dd/yyyy"))
+                ds = Instance.ParticipantServicesAgent().GetAdjEligContactByStateWicIDandScreenDate(StateWicID, ScreenDate.Date)
             End If
             Dim AdjEligContact As New AdjunctiveEligibilityContact(ds)
             Return AdjEligContact
