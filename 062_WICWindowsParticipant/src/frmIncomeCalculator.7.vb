@@ -135,6 +135,7 @@ Partial Public Class frmIncomeCalculator
                 mCurrentIncomeItems = mIncomeItems.Copy()
             End If
             incomeItem = Nothing
+            frmEditItem.Dispose()
             frmEditItem = Nothing
             Me.Cursor = Cursors.Default
         End Try
