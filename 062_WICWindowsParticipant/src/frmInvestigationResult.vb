@@ -20,12 +20,6 @@ Public Class frmInvestigationResult
 
 #Region "Constants"
 
-    ''' <summary>
-    ''' This is compared with the combo's SelectedIndex, not with a code value. It only points
-    ''' at "None" while exactly two descriptions sort ahead of it.
-    ''' </summary>
-    Private Const NoneValue As Integer = 2
-
 #End Region
 
 #Region " Properties "
@@ -120,7 +114,7 @@ Public Class frmInvestigationResult
                     .DisplayMember = "Description"
                     .SelectedIndex = 0
                     If cboInvestigationCode.SelectedValue <> String.Empty Then
-                        .SelectedValue = "Description"
+                        .SelectedItem = objDicListItem
                     End If
                 End With
             End If
@@ -165,7 +159,8 @@ Public Class frmInvestigationResult
         Cursor = Cursors.WaitCursor
 
         Try
-            If cboInvestigationCode.SelectedIndex <> NoneValue Then
+            Dim selItem As DictionaryListItem = TryCast(cboInvestigationCode.SelectedItem, DictionaryListItem)
+            If selItem IsNot Nothing AndAlso selItem.Description <> "None" Then
                 lblInvestigationDateValue.Text = DateTime.Today
             Else
                 lblInvestigationDateValue.Text = ""
