@@ -159,4 +159,24 @@ Public Class InvestigationResultsJobTests
         Assert.Equal(Today, investigated.InvestigationDate)
     End Sub
 
+    ''' <summary>frmInvestigationResult dates a code picked today and None not, wherever None sorts among the codes.</summary>
+    <Fact>
+    Public Sub ARealCodeIsDatedTodayAndNoneIsNot()
+        Exec("INSERT INTO REFERENCEDICTIONARY (CATEGORY, EXTERNALID, DESCRIPTION, SORTVALUE, ACTIVE, SYSTEMDEFINED, HIDDEN) VALUES ('INVESTCODE', '01', 'Dual enrollment confirmed', 1, 'Y', 'Y', 'N'), ('INVESTCODE', '02', 'Not a duplicate', 2, 'Y', 'Y', 'N')")
+        GetType(WIC.LocalCache.Dictionary).GetField("m_ReferenceDictionary", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
+        Using dialog As New WIC.Windows.Participant.frmInvestigationResult()
+            dialog.InvestigationResultListItem = New WIC.Participant.InvestigationResultListItem With {.StateWicId1 = "20000001", .StateWicId2 = "20000002", .ParticipationCYM = 202603}
+            dialog.Show()
+            Dim codes = CType(dialog.Controls.Find("cboInvestigationCode", True).Single(), System.Windows.Forms.ComboBox)
+            Dim dated = Function(description As String)
+                            codes.SelectedIndex = codes.FindStringExact(description)
+                            Return dialog.Controls.Find("lblInvestigationDateValue", True).Single().Text
+                        End Function
+
+            Assert.Equal(CStr(Today), dated("Not a duplicate"))
+            Assert.Equal("", dated("None"))
+            Assert.Equal(CStr(Today), dated("Dual enrollment confirmed"))
+        End Using
+    End Sub
+
 End Class
