@@ -103,4 +103,31 @@ Public Class ModalCloseTests
         Assert.Equal(1, closings)
     End Sub
 
+    ''' <summary>062 frmPotentialDuplicateApplicant's Complete Prescreening closes the dialog with OK and leaves it to its caller
+    ''' (030 frmPrescreenApplicant reads its SelectedIndex, then disposes it).</summary>
+    <Fact>
+    Public Sub CompletePrescreeningClosesThePotentialDuplicateDialogWithOk()
+        Dim result As DialogResult, disposed As Boolean = True
+        Dim program As New Threading.Thread(
+            Sub()
+                Using dialog As New WIC.Windows.Participant.frmPotentialDuplicateApplicant(), clock As New Timer()
+                    dialog.ParticipantListItems = New WIC.Participant.ParticipantListItems
+                    AddHandler dialog.Shown, Sub() clock.Start()
+                    clock.Interval = 100
+                    AddHandler clock.Tick, Sub()
+                                               clock.Stop()
+                                               CType(dialog.Controls.Find("btnCompletePrescreening", True).Single(), Button).PerformClick()
+                                           End Sub
+                    result = dialog.ShowDialog()
+                    disposed = dialog.IsDisposed
+                End Using
+            End Sub)
+        program.SetApartmentState(Threading.ApartmentState.STA)
+        program.IsBackground = True
+        program.Start()
+        Assert.True(program.Join(30000))
+        Assert.Equal(DialogResult.OK, result)
+        Assert.False(disposed)
+    End Sub
+
 End Class
