@@ -409,11 +409,11 @@ Public Class frmReportDialogWithReportByAgency
                 End If
                 'Work Item 106503
                 If mLessThanOrEqualPCCurrentYear AndAlso Not nudYear.Text.Trim = "" Then
-                    ' The date string is month first, for example "3/01/2024". GetLastDayofMonth
+                    ' The selected month and year form a date, for example 1 Mar 2024. GetLastDayofMonth
                     ' turns it into 31 Mar 2024, which must not be later than
                     ' ProcssControlCurrentDate. With no month selected, the ToString call throws,
                     ' and the Catch records that as an error rule.
-                    If WindowsFormUtilities.GetLastDayofMonth(CType(cboMonth.SelectedValue.ToString.Trim + "/01/" & nudYear.Value, Date)) > ProcssControlCurrentDate Then
+                    If WindowsFormUtilities.GetLastDayofMonth(New Date(CInt(nudYear.Value), CInt(cboMonth.SelectedValue.ToString.Trim), 1)) > ProcssControlCurrentDate Then
                         ruleList.Add(Rule.LevelTypeEnum.Error, mResource.GetString(10469D).Replace("The Year must be less than or equal to the current year", "The Month/Year selected must be less than or equal to " & ChrW(13) & "the current month/year value used by the month-end process"), "", cboMonth.Tag)
                     End If
                 End If
