@@ -335,7 +335,7 @@ Public Class frmSelectOtherMember
 
         Try
 
-            Dim iHwnd As Long
+            Dim iHwnd As IntPtr
             Dim iResult As Long
             Dim currentCell As System.Windows.Forms.DataGridCell
             Dim rowItem As Integer
@@ -353,7 +353,8 @@ Public Class frmSelectOtherMember
             applicationModeText = String.Empty
             ' Choosing the participant this process already shows never starts a second process.
             If stateId = memberStateWicId Then
-                iHwnd = CurrentProcess.MainWindowHandle.ToInt32()
+                CurrentProcess = Diagnostics.Process.GetCurrentProcess()
+                iHwnd = If(Type.GetType("Mono.Runtime") Is Nothing, CurrentProcess.MainWindowHandle, Application.OpenForms(0).Handle)
                 iResult = OpenIcon(iHwnd)
                 iResult = SetForegroundWindow(iHwnd)
 
