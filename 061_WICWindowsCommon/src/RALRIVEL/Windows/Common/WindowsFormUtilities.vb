@@ -58,9 +58,7 @@ Public Class WindowsFormUtilities
             DateAdd(DateInterval.Month, 1, EndMonthStartingDate)).ToString  ' Get the month following the starting month
         Dim endingMonthYear As String = DatePart(DateInterval.Year, _
              DateAdd(DateInterval.Month, 1, EndMonthStartingDate)).ToString ' Get the year of the following month
-        ' DateValue reads the month/day/year string with the current culture, so that culture must
-        ' put the month first.
-        Return DateAdd(DateInterval.Day, -1, DateValue(endingMonth & "/1/" & endingMonthYear)) 'get the last day of the ending month
+        Return DateAdd(DateInterval.Day, -1, New Date(CInt(endingMonthYear), CInt(endingMonth), 1)) 'get the last day of the ending month
     End Function
 
     ''' <summary>
