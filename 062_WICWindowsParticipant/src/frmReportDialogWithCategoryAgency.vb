@@ -279,10 +279,10 @@ Public Class frmReportDialogWithCategoryAgency
                 End If
                 If (mLessThanOrEqualPCCurrentYear = True AndAlso cboMonth.SelectedIndex <> -1) Then
                     ' The last day of the chosen month must not be later than the
-                    ' process-control date. For example, month 6 of year Y becomes "6/01/Y",
+                    ' process-control date. For example, month 6 of year Y becomes 1 June of Y,
                     ' whose last day is June 30 of Y. That passes only if the process date is
                     ' on or after it.
-                    If (WIC.Windows.Common.WindowsFormUtilities.GetLastDayofMonth(cboMonth.SelectedValue.ToString.Trim & "/01/" & nudYear.Value) > ProcssControlCurrentDate) Then
+                    If (WIC.Windows.Common.WindowsFormUtilities.GetLastDayofMonth(New Date(CInt(nudYear.Value), CInt(cboMonth.SelectedValue.ToString.Trim), 1)) > ProcssControlCurrentDate) Then
                         'Fix the error message to track Month/Year fields.
                         tmpRules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResource.GetString(CType(10443, Int64)).Replace("The Year must be less than or equal to the current year", "The Month/Year selected must be less than or equal to the current month/year value used by the month-end process"), "", CType(nudYear.Tag, String)))
                     End If
