@@ -722,10 +722,9 @@ Public Class frmReportDialogWithReportByClinic
             If mLessThanOrEqualPCCurrentYear = True AndAlso nudYear.Text.Trim() <> "" Then
                 ' The last day of the chosen month must not fall after the process-control
                 ' month end. For example, with that date in month 5, choosing month 6 of the
-                ' same year fails. The "month/01/year" string relies on the current culture
-                ' reading the month first. With no month selected, the exception raised here
-                ' becomes an error rule through the Catch below.
-                If (WIC.Windows.Common.WindowsFormUtilities.GetLastDayofMonth(CDate(Me.cboMonth.SelectedValue.ToString().Trim() & "/01/" & Me.nudYear.Value))) > ProcssControlCurrentDate Then
+                ' same year fails. The date is built from the month and year numbers. With no month
+                ' selected, the exception raised here becomes an error rule through the Catch below.
+                If (WIC.Windows.Common.WindowsFormUtilities.GetLastDayofMonth(New Date(CInt(Me.nudYear.Value), CInt(Me.cboMonth.SelectedValue.ToString.Trim), 1))) > ProcssControlCurrentDate Then
                     rules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, mResource.GetString(5123), "", nudYear.Tag))
                 End If
             End If
