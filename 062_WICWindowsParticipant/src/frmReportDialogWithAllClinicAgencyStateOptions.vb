@@ -300,11 +300,11 @@ Dim monthcombos As Wic.LocalCache.DictionaryListItems
             If Me.mLessThanOrEqualPCCurrentYear Then
                 If Me.nudYear.Text.Trim <> "" Then
                     ' Builds a date from the month value and the year, e.g. month "2" and year
-                    ' 2024 give "2/01/2024", whose last day is Feb 29, 2024. With a current month
+                    ' 2024 give 1 Feb 2024, whose last day is Feb 29, 2024. With a current month
                     ' end of Mar 31, 2024, March passes and April 2024 (Apr 30) fails. If no month
                     ' is selected, SelectedValue is Nothing and the exception is reported by the
                     ' Catch below.
-                    Dim selectedDate As DateTime = Wic.Windows.Common.WindowsFormUtilities.GetLastDayofMonth(CDate(Me.cboMonth.SelectedValue.ToString.Trim & "/01/" & Me.nudYear.Value))
+                    Dim selectedDate As DateTime = Wic.Windows.Common.WindowsFormUtilities.GetLastDayofMonth(New Date(CInt(Me.nudYear.Value), CInt(Me.cboMonth.SelectedValue.ToString.Trim), 1))
                     If selectedDate > Me.ProcssControlCurrentDate Then
                         objRules.Add(New Rule(Rule.LevelTypeEnum.Error, _
                          Me.mResourceManager.GetString(5123), _
