@@ -192,7 +192,7 @@ Public Class frmReportDialogWithAgencyClinicReportTypeMonthYear
                 err = True
             End If
             If Me.mLessThanOrEqualPCCurrentYear = True AndAlso nudYear.Text.Trim <> "" AndAlso _
-                WindowsFormUtilities.GetLastDayofMonth(CDate(cboMonth.SelectedValue.ToString.Trim & "/01/" & CStr(nudYear.Value))) > Me.ProcssControlCurrentDate Then
+                WindowsFormUtilities.GetLastDayofMonth(New Date(CInt(nudYear.Value), CInt(cboMonth.SelectedValue.ToString.Trim), 1)) > Me.ProcssControlCurrentDate Then
                 ' The replacement changes the resource text only if it contains that exact
                 ' sentence.
                 oValidationTypeList.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Info, oResources.GetString(10469D).Replace("The Year must be less than or equal to the current year", "The Month/Year selected must be less than or equal to" & ControlChars.CrLf & "the current month/year value used by the month-end process"), "", "Year")
