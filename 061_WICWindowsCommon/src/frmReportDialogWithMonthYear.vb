@@ -646,7 +646,7 @@ Partial Public Class frmReportDialogWithMonthYear
                     ' Compares the last day of the chosen month with the month-end date loaded in
                     ' Initialize. For example, March 2024 becomes 3/31/2024 and is accepted only
                     ' if that month-end date is on or after it.
-                    If WindowsFormUtilities.GetLastDayofMonth(CDate(cboMonth.SelectedValue.ToString.Trim & "/01/" & nudYear.Value)) > Me.ProcssControlCurrentDate Then
+                    If WindowsFormUtilities.GetLastDayofMonth(New Date(CInt(nudYear.Value), CInt(cboMonth.SelectedValue.ToString.Trim), 1)) > Me.ProcssControlCurrentDate Then
                         ' Reuses message 10469 with its sentence replaced. The replacement happens
                         ' only if the resource text holds that sentence exactly.
                         lRules.Add(Rule.LevelTypeEnum.etLow, mResourceManager.GetString(10469D).Replace("The Year must be less than or equal to the current year", "The Month/Year selected must be less than or equal to" & vbNewLine & "the current month/year value used by the month-end process"), "", "Year")
@@ -657,7 +657,7 @@ Partial Public Class frmReportDialogWithMonthYear
             'verify that the month and year selected is less than or equal to the close-out month/year
             If Me.IsCloseOutDate = True Then
                 If nudYear.Text.Trim() <> "" Then
-                    If WindowsFormUtilities.GetLastDayofMonth(CDate(cboMonth.SelectedValue.ToString.Trim & "/01/" & nudYear.Value)) > Me.CloseOutDate Then
+                    If WindowsFormUtilities.GetLastDayofMonth(New Date(CInt(nudYear.Value), CInt(cboMonth.SelectedValue.ToString.Trim), 1)) > Me.CloseOutDate Then
                         ' Same rule as above, but against the close-out month-end date, with the
                         ' same reliance on the exact resource wording.
                         lRules.Add(Rule.LevelTypeEnum.etLow, mResourceManager.GetString(10469D).Replace("The Year must be less than or equal to the current year", "The Month/Year selected must be less than or equal to" & vbNewLine & "the close-out month/year value used by the month-end process"), "", "Year")
