@@ -311,7 +311,7 @@ Public Class frmReportDialogWithReportPeriodAgency
                     If nudYear.Text.Trim() <> "" Then
 
                         'checking if system date is less than the selected year and month
-                        If (WindowsFormUtilities.GetLastDayofMonth(CDate(cboMonth.SelectedValue.ToString.Trim() & "/01" & "/" & nudYear.Value)) > ProcssControlCurrentDate) Then
+                        If (WindowsFormUtilities.GetLastDayofMonth(New Date(CInt(nudYear.Value), CInt(cboMonth.SelectedValue.ToString.Trim), 1)) > ProcssControlCurrentDate) Then
 
                             rules.Add(New Rule(Rule.LevelTypeEnum.Rejection, resourceMgr.GetString(5123), "", CStr(nudYear.Tag)))
 
