@@ -463,7 +463,7 @@ Public Class frmFormulaUsage
                 ' month with the stored month-end date. For example, with a month-end of
                 ' 3/31/2024, choosing April 2024 gives 4/30/2024, which is later, so it is
                 ' rejected. March 2024 passes.
-                If WindowsFormUtilities.GetLastDayofMonth(CType(cboMonth.SelectedValue.ToString.Trim() & "/01/" & CType(nudYear.Value, String), Date)) > ProcssControlCurrentDate Then _
+                If WindowsFormUtilities.GetLastDayofMonth(New Date(CInt(nudYear.Value), CInt(cboMonth.SelectedValue.ToString.Trim), 1)) > ProcssControlCurrentDate Then _
                    mBrokenRules.Add(Rule.LevelTypeEnum.Stop, mResourceManager.GetString(ResourceManager.ResourceIDs.ValidationRangeSelectMaxValue).Replace("The Year must be less than or equal to the current year", "The Month/Year selected must be less than or equal to the current month/year value used by the month-end process"), "", "Year")
             End If
         End If
