@@ -37,7 +37,7 @@ Public Class WindowsFormUtilities
     End Sub
     ''' <summary>
     ''' KeyPress handler for a year box. A digit is refused once four characters are already
-    ''' entered, and backspace is always allowed.
+    ''' entered outside the selection it replaces, and backspace is always allowed.
     ''' </summary>
     Public Shared Sub ValidateNumericUpDownYear(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         Dim NumericUpDownYear As NumericUpDown = CType(sender, NumericUpDown)
@@ -45,8 +45,8 @@ Public Class WindowsFormUtilities
         If Not IsNumeric(e.KeyChar) Then
             e.Handled = Not WIC.Common.Utilities.IsNumericCharacter(AscW(e.KeyChar))
         ElseIf Asc(e.KeyChar) <> Keys.Back Then
-            'good ole 3 for length
-            e.Handled = NumericUpDownYear.Text.Length > 3
+            'good ole 3 for length, less the selected text that the digit replaces
+            e.Handled = NumericUpDownYear.Text.Length - NumericUpDownYear.Controls.OfType(Of TextBoxBase)().Sum(Function(box) box.SelectionLength) > 3
         End If
     End Sub
     ''' <summary>
