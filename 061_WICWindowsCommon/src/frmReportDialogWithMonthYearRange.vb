@@ -288,16 +288,16 @@ Public Class frmReportDialogWithMonthYearRange
 
     Private Sub nudYearBegin_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudYearBegin.KeyPress
         ' Character 8 is backspace and is always allowed. Any other key is blocked once four
-        ' characters are typed, which limits entry to a four-digit year.
+        ' characters are typed outside the selection, which limits entry to a four-digit year.
         If Asc(e.KeyChar) <> 8 Then
-            e.Handled = nudYearBegin.Text.Length > 3
+            e.Handled = nudYearBegin.Text.Length - nudYearBegin.Controls.OfType(Of TextBoxBase)().Sum(Function(box) box.SelectionLength) > 3
         End If
 
     End Sub
 
     Private Sub nudYearEnd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudYearEnd.KeyPress
         If Asc(e.KeyChar) <> 8 Then
-            e.Handled = nudYearEnd.Text.Length > 3
+            e.Handled = nudYearEnd.Text.Length - nudYearEnd.Controls.OfType(Of TextBoxBase)().Sum(Function(box) box.SelectionLength) > 3
         End If
     End Sub
 End Class
