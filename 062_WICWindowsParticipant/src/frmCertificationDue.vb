@@ -643,8 +643,7 @@ Public Class frmCertificationDue
 
             localRefData.GetData(WIC.LocalCache.LocalReferenceData.TableEnum.ServiceSites, WIC.Utilities.Mapping.ServiceSiteMapping.GetMappings(), CType(siteList, DRALENIA.BPDS.BusinessObjectCollection), siteFilter, False)
 
-            ' With no sites for the agency the list stays unbound and empty, and Verify then
-            ' rejects the form.
+            ' With no sites for the agency the list is emptied, and Verify then rejects the form.
             If siteList.Count > 0 Then
                 With lstServiceSites
                     ' A new BindingContext keeps this list's current item separate from other
@@ -657,6 +656,8 @@ Public Class frmCertificationDue
                     ' several.
                     .SelectedIndex = -1
                 End With
+            Else
+                lstServiceSites.DataSource = Nothing
             End If
 
         Catch ex As Exception
