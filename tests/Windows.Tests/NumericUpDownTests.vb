@@ -17,4 +17,19 @@ Public Class NumericUpDownTests
         End Using
     End Sub
 
+    ''' <summary>A report dialog's year box (061 WindowsFormUtilities.ValidateNumericUpDownYear): a digit typed over the whole selected year is taken.</summary>
+    <Fact>
+    Public Sub ADigitTypedOverTheSelectedYearIsTaken()
+        Using form As New DRALENIA.BPDS.Windows.Forms.Form(), box As New NumericUpDown() With {.Minimum = 1900, .Maximum = 3000, .Value = 2024}
+            form.Controls.Add(box)
+            form.Show()
+            box.Controls.OfType(Of TextBox)().Single().SelectAll()
+            Dim key As New KeyPressEventArgs("2"c)
+
+            WIC.Windows.Common.WindowsFormUtilities.ValidateNumericUpDownYear(box, key)
+
+            Assert.False(key.Handled)
+        End Using
+    End Sub
+
 End Class
