@@ -32,4 +32,18 @@ Public Class NumericUpDownTests
         End Using
     End Sub
 
+    ''' <summary>The one month/year report dialog with Excel output (062 frmReportDialogOneMonthYearWithExcel): a digit typed over the whole selected year is taken.</summary>
+    <Fact>
+    Public Sub TheExcelReportDialogTakesADigitTypedOverTheSelectedYear()
+        Using dialog As New WIC.Windows.Participant.frmReportDialogOneMonthYearWithExcel()
+            Dim box As NumericUpDown = CType(dialog.Controls.Find("nudYear", True).Single(), NumericUpDown)
+            box.Controls.OfType(Of TextBox)().Single().SelectAll()
+            Dim key As New KeyPressEventArgs("2"c)
+
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {key})
+
+            Assert.False(key.Handled)
+        End Using
+    End Sub
+
 End Class
