@@ -160,7 +160,7 @@ Public Class Above50PercentVendor
         If criteria.Zip IsNot Nothing Then
             invalidPart = "!@#$%^&*(){}[]""_+<>?/"
             For Each c As Char In invalidPart.ToCharArray
-                criteria.Zip = criteria.Zip.Replace(c, ChrW(0))
+                criteria.Zip = criteria.Zip.Replace(c.ToString, "")
             Next
             ' Anything past five characters gets a hyphen after the fifth, e.g. "123456789"
             ' becomes "12345-6789". The trailing % makes this a prefix match.
