@@ -67,6 +67,29 @@ Public Class WaitingListJobTests
         Assert.False(agent.VerifyWaitingListCriteria("I", Today.AddMonths(-2), False, ""))
         Assert.False(agent.VerifyWaitingListCriteria("N", Today.AddYears(-25), True, ""))
     End Sub
+
+    ''' <summary>
+    ''' Show Top (frmWaitingListManager's Refresh View) asked for one entry fewer than the list holds: that many are shown.
+    ''' </summary>
+    <Fact>
+    Public Sub ShowTopShowsTheNumberOfEntriesAsked()
+        AddHousehold("10000021")
+        AddMember("20000021", "10000021", "Gia", Today.AddYears(-28), "P")
+        AddMember("20000022", "10000021", "Hal", Today.AddYears(-3), "C")
+        PutOnList("20000021", "1") : PutOnList("20000022", "3")
+        Using window As New WIC.Windows.Participant.frmWaitingListManager
+            window.Show()
+            Dim find = Function(name As String) window.Controls.Find(name, True).Single()
+            Dim entries = CType(find("nudEntries"), System.Windows.Forms.NumericUpDown)
+            CType(find("chkShowtop"), System.Windows.Forms.CheckBox).Checked = True
+            entries.Value = entries.Maximum
+            CType(find("btnRefreshView"), System.Windows.Forms.Button).PerformClick()
+            Dim listed As Integer = CInt(find("lblTotalValue").Text)
+            entries.Value = listed - 1
+            CType(find("btnRefreshView"), System.Windows.Forms.Button).PerformClick()
+            Assert.Equal(CStr(listed - 1), find("lblTotalValue").Text)
+        End Using
+    End Sub
 End Class
 
 ''' <summary>
