@@ -150,4 +150,16 @@ Public Class VendorListJobTests
         Assert.Equal("Springfield", mServer.NewHelper().ExecuteScalar("SELECT City FROM Address WHERE AddressID = " & changes.Addresses(1).AddressID))
     End Sub
 
+    ''' <summary>Manage Above-50% Vendors (064 Above50PercentVendor.FilterVendorData) searched by a nine-digit ZIP typed with its
+    ''' hyphen: the vendor at that ZIP is found.</summary>
+    <Fact>
+    Public Sub AnAbove50PercentVendorIsFoundByItsZipTypedWithItsHyphen()
+        Dim vendors As New System.Data.DataTable
+        vendors.Columns.Add("VendorID") : vendors.Columns.Add("Above50PercentVendor") : vendors.Columns.Add("ZIP")
+        vendors.Rows.Add("000221", "Y", "12345-6789")
+        vendors.Rows.Add("000222", "Y", "12399-0001")
+        Dim found = WIC.Windows.Vendor.Above50PercentVendor.FilterVendorData(vendors, New WIC.Windows.Vendor.Above50PercentVendor.DataCriteria(True) With {.Zip = "12345-6789"})
+        Assert.Equal("000221", Assert.Single(found.Cast(Of System.Data.DataRowView)())("VendorID"))
+    End Sub
+
 End Class
