@@ -470,4 +470,16 @@ Public Class VendorFolderJobTests
         Assert.Equal("Dear Ms. Stockton:", "Dear " & letter.Salutation & " " & letter.LastName & ":")
     End Sub
 
+    ''' <summary>An inventory audit's UPC list sorted by description (064 frmInvAud_Items.SortUPC, ClassSorter) when a UPC has
+    ''' none: it sorts first and the others follow in order.</summary>
+    <Fact>
+    Public Sub TheAuditsUpcsSortByDescriptionAlsoWhenOneHasNone()
+        Dim upcs As New WIC.FoodInstruments.UPCs
+        For Each description In {"Milk", Nothing, "bread"}
+            upcs.Add(New WIC.FoodInstruments.UPC With {.UpcCd = CStr(upcs.Count), .UpcDescription = description})
+        Next
+        upcs.Sort(New WIC.Windows.Vendor.ClassSorter("UpcDescription", WIC.Windows.Vendor.SortByType.Property, WIC.Windows.Vendor.cSortDirection.Ascending))
+        Assert.Equal({"1", "2", "0"}, upcs.Cast(Of WIC.FoodInstruments.UPC)().Select(Function(u) u.UpcCd))
+    End Sub
+
 End Class
