@@ -84,7 +84,7 @@ Public Class ExcelCostContainmentCertification
             ' Retrieve report creation date.  Used when creating
             ' unique filename
             '
-            mReportDate = Today.ToString("MM/dd/yyyy")
+            mReportDate = Today
 
             ' The template file name comes from the statement record fetched here.
             oTranslator.fromXML(ServiceInstance.VendorServices().GetStatement(90003), _
