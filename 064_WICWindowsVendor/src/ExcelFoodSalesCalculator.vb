@@ -28,7 +28,7 @@ Public Class ExcelFoodSalesCalculator
         Dim objStatement As New Statement
         Dim objTranslator As Translator = New Translator()
         Try
-            mReportDate = Today.ToString("MM/dd/yyyy")
+            mReportDate = Today
 
             ' load the Statement template info for use in creation of XLS template name
             objTranslator.fromXML(ServiceInstance.VendorServices.GetStatement(VendorReportType.FoodSalesAudit), objStatement)
