@@ -228,16 +228,16 @@ Public Class ExcelMaximumReimbursementAmount
             sql.Append("       CASE WHEN ER.TOTALRDMAMT IS NULL" & vbCrLf)
             sql.Append("          THEN 0" & vbCrLf)
             sql.Append("          ELSE ER.TOTALRDMAMT END AS TOTALRDMAMT," & vbCrLf)
-            sql.Append(" 	   ER.EXCEEDCNT," & vbCrLf)
-            sql.Append(" 	   ER.EXCEEDAMT" & vbCrLf)
+            sql.Append(" 	   COALESCE(ER.EXCEEDCNT, 0) AS EXCEEDCNT," & vbCrLf)
+            sql.Append(" 	   COALESCE(ER.EXCEEDAMT, 0) AS EXCEEDAMT" & vbCrLf)
             sql.Append(" FROM (" & vbCrLf)
             sql.Append(" 	 SELECT P.FOODINSTRUMENTTYPE, MAX(P.PRICE) AS MAXPRICE, MAX(P.AVGPRICE) AS MAXAVGPRICE" & vbCrLf)
             sql.Append(" 	 FROM dbo.PEERGROUPFOODINSTTYPEPRICEHIST P" & vbCrLf)
             sql.Append(" WHERE P.FOODINSTRUMENTTYPE = " & FITypeSql() & vbCrLf)
             sql.Append(" AND P.PRICECYM = '" & mSelectedYearMonth & "'" & vbCrLf)
             sql.Append(" GROUP BY P.FOODINSTRUMENTTYPE" & vbCrLf)
-            sql.Append(" 	 ) MR," & vbCrLf)
-            sql.Append("  	 (" & vbCrLf)
+            sql.Append(" 	 ) MR" & vbCrLf)
+            sql.Append("  	 LEFT OUTER JOIN (" & vbCrLf)
             sql.Append(" 	 SELECT FI2.FOODINSTRUMENTTYPE," & vbCrLf)
             sql.Append(" 	 		COUNT(FI2.FOODINSTRUMENTTYPE) AS TOTALRDMCNT," & vbCrLf)
             sql.Append(" 			SUM(FI2.PAIDAMT) AS TOTALRDMAMT," & vbCrLf)
@@ -259,11 +259,10 @@ Public Class ExcelMaximumReimbursementAmount
             sql.Append(" 	   AND FI2.FOODINSTRUMENTTYPE = " & FITypeSql() & vbCrLf)
             sql.Append(" 	   AND P1.FOODINSTRUMENTTYPE = FI2.FOODINSTRUMENTTYPE" & vbCrLf)
             sql.Append(" 	 GROUP BY FI2.FOODINSTRUMENTTYPE" & vbCrLf)
-            sql.Append(" 	 ) ER" & vbCrLf)
+            ' ER is left-joined to MR, so a month with no redemptions of this type still returns
+            ' the price row, with zero counts and totals.
+            sql.Append(" 	 ) ER ON ER.FOODINSTRUMENTTYPE = MR.FOODINSTRUMENTTYPE " & vbCrLf)
             sql.Append(" WHERE MR.FOODINSTRUMENTTYPE = " & FITypeSql() & vbCrLf)
-            ' MR and ER are inner-joined, so a month with no redemptions of this type returns no
-            ' row and the all-vendor fields keep their previous values.
-            sql.Append("   AND ER.FOODINSTRUMENTTYPE = MR.FOODINSTRUMENTTYPE " & vbCrLf)
             sql.Append(" ORDER BY MR.FOODINSTRUMENTTYPE" & vbCrLf)
             ds = Me.GetReportDataSet(sql.ToString)
 
@@ -326,6 +325,7 @@ Public Class ExcelMaximumReimbursementAmount
             ' column D.
             sql.Append(" ORDER BY PGPFITPH.FOODINSTRUMENTTYPE, PGPFITPH.PEERGROUP" & vbCrLf)
             ds = Me.GetReportDataSet(sql.ToString)
+            mPeerGroupRows = -1
 
             For Each rowView In ds.Tables(0).DefaultView
                 ' Arrays are filled in query order, matching the column order written later.
