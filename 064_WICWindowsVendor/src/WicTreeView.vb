@@ -584,6 +584,11 @@ Public Class WicTreeView
         If Me.NodeIndex.ContainsKey(Occurence.OccurenceID) Then
 
             For Each existingNode As WicTreeNode In Me.NodeIndex.Item(Occurence.OccurenceID)
+                ' An ID key can hold both event and followup nodes, so only copies of the
+                ' occurrence's own kind are synced.
+                If (existingNode.NodeInfo.TreeNodeType = TreeNodeTypeEnum.tntEvent) <> Occurence.IsEvent Then
+                    Continue For
+                End If
                 existingNode.RefreshText()
                 Dim occurenceIDs As New List(Of Integer)
 
@@ -611,7 +616,7 @@ Public Class WicTreeView
                     ' copies find it present and sync it instead.
                     If Not treenodes.Contains(followupActivity.FollowupActivityId) AndAlso followupActivity.FollowupActivityId > 0 Then
 
-                        Me.AddFollowupToOccurence(followupActivity, Occurence.OccurenceID)
+                        Me.AddFollowupToOccurence(followupActivity, Occurence.OccurenceID, Occurence.IsEvent)
                     Else
                         Me.SyncTreeToOccurence(followupActivity)
                     End If
