@@ -348,16 +348,16 @@ Public Class ctlDocumentScanning
             Dim FirstIndex As Integer = 0
             Dim FoundIndex As Boolean = False
             Dim RowIndex As Integer = -1
-            ' Each row dated on or before ActionDate overwrites RowIndex, but only the first row
-            ' dated after it does. So the result is whichever of these the scan meets last. With
-            ' ActionDate 10:00 and rows at 09:00, 09:30, 11:00 and 12:00, RowIndex goes 0, 1, 2
-            ' and stays 2. Every row is read; a row whose first cell can't be read as a Date throws
-            ' and is skipped by the empty Catch.
+            ' The rows come newest scan first, and a new document is scanned after its ActionDate
+            ' (today), so the first row dated after ActionDate is the new document. Rows dated on
+            ' or before it are used only until such a row is met. With ActionDate 10:00 and rows
+            ' at 12:00, 11:00, 09:30 and 09:00, RowIndex is 0. Every row is read; a row whose first
+            ' cell can't be read as a Date throws and is skipped by the empty Catch.
             For i As Integer = 0 To dgScannedDocuments.RowCount - 1
                 Try
                     Dim dateString As Date = dgScannedDocuments(i, 0)
                     If dateString <= ActionDate Then
-                        RowIndex = i
+                        If FoundIndex = False Then RowIndex = i
                         Continue For
                     End If
                     If FoundIndex = False Then
