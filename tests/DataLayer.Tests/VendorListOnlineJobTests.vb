@@ -623,6 +623,30 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(New Byte() {255, 216, 255, 224, 1, 2}, agent.GetVendorImage("461", listed.AddedDate).Contents)
     End Sub
 
+    ''' <summary>VF2 Documents tab (064 ctlDocumentScanning): after a document is added the row selected is the new one,
+    ''' the newest listed, though an older document is listed below it.</summary>
+    <Fact>
+    Public Sub TheDocumentJustAddedIsTheRowSelected()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('462', 'Aspen Market', '3')")
+        Dim agent As New VendorServicesAgent()
+        For Each added In {#11/2/2026 10:00:00 AM#, Now}
+            Dim document As New VendorEvent With {.VendorId = "462", .Type = 57, .Description = "Document", .UserId = "clinic1", .StartDate = added.Date, .ActionDate = added.Date}
+            agent.SaveVendorImageAndOccurence(document, Nothing, New VendorImage With {.VendorId = "462", .Contents = New Byte() {1}, .DocFileExtension = ".jpg", .AddedDate = added, .DocumentImageTypeCd = "2", .Comments = "Licence"}, "clinic1")
+        Next
+
+        Using form As New System.Windows.Forms.Form, documents As New WIC.Windows.Vendor.ctlDocumentScanning With {.VendorId = "462", .OccurenceTypeID = 57}
+            form.Controls.Add(documents)
+            form.Show()
+            documents.Occurence = New VendorEvent With {.ActionDate = Date.Today}
+            documents.ReselectRow()
+
+            Dim grid = CType(documents.Controls.Find("dgScannedDocuments", True).Single(), System.Windows.Forms.DataGrid)
+            Assert.Equal(2, grid.BindingContext(grid.DataSource, grid.DataMember).Count)
+            Assert.True(grid.IsSelected(0))
+            Assert.False(grid.IsSelected(1))
+        End Using
+    End Sub
+
     ''' <summary>V5: Manage Communication Templates (frmEditCommunicationTemplate) saves a template's changed subject; the
     ''' template is read back with it.</summary>
     <Fact>
