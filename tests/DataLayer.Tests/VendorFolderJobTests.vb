@@ -482,4 +482,34 @@ Public Class VendorFolderJobTests
         Assert.Equal({"1", "2", "0"}, upcs.Cast(Of WIC.FoodInstruments.UPC)().Select(Function(u) u.UpcCd))
     End Sub
 
+    ''' <summary>The Compliance Buy Meeting letter (LetterMailMergeGenerator) to a vendor's two store contacts shows each of them
+    ''' the amount of the buy's checks.</summary>
+    <Fact>
+    Public Sub EachContactsComplianceBuyMeetingLetterShowsTheChecksAmount()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('706', 'Juniper Foods', '3')")
+        central.ExecuteNonQuery("INSERT INTO Address (AddressID, Address1, City, StateCd, ZIPCode) VALUES (7061, '6 Elm St', 'Springfield', 'ZZ', '12345')")
+        central.ExecuteNonQuery("INSERT INTO AddressCrossRef (AddressCrossRefID, TableName, TableKey, AddressID, AddressType, Active) VALUES (7061, 'VENDOR', '706', 7061, 'Phys', 'Y')")
+        For Each contact In {7061, 7062}
+            central.ExecuteNonQuery("INSERT INTO Contact (ContactID, FirstName, LastName) VALUES (" & contact & ", 'Jo', 'Juniper')")
+            central.ExecuteNonQuery("INSERT INTO ContactCrossRef (ContactCrossRefID, TableName, TableKey, ContactID, ContactType, Active) VALUES (" & contact & ", 'VENDOR', 706, " & contact & ", 'WicContact', 'Y')")
+        Next
+        Dim infos As New VendorInfos
+        infos.Add(CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("706"), GetType(VendorInfo)), VendorInfo))
+        Dim definitions As New List(Of WIC.MailMerge.MailMergeReportDefinition)
+        Dim blank As String = ""
+        Dim day As Date = Today
+        Dim generator As New WIC.Windows.Vendor.LetterMailMergeGenerator(infos, definitions, Nothing, Nothing, Nothing, Nothing, Nothing, blank, day, blank)
+        generator.chkStoreContact = True
+        generator.chkPhysical = True
+        generator.mReturnedComplianceBuy.ReturnedComplianceBuyChecks = New ReturnedComplianceBuyChecks From {New ReturnedComplianceBuyCheck With {.SerialNo = "60000011", .RedeemedAmount = 12.5D, .ReturnedCompCheckViolations = New ReturnedCompCheckViolations}}
+
+        generator.MainLoop(VendorLetterTypeEnum.vltComplianceBuyMeeting)
+
+        Dim letters = definitions(0).DataSource.Cast(Of VendorLetterItem)().ToList()
+        Assert.Equal(2, letters.Count)
+        Assert.All(letters, Sub(letter) Assert.Equal("$ 12.50", letter.AmountOfChecks))
+    End Sub
+
 End Class
