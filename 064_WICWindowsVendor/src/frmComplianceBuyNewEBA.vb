@@ -32,7 +32,7 @@ Public Class frmComplianceBuyNewEBA
             Return True
         End If
         Dim resMgr As New ResourceManager
-        MessageBox.Show(resMgr.GetString(5087D), ParentForm.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show(resMgr.GetString(5087D), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Return False
 
     End Function
@@ -141,6 +141,7 @@ Public Class frmComplianceBuyNewEBA
             .LastName = Me.ctlParticipantInfo.ComplianceBuy.LastName
             .DateOfBirth = Me.ctlParticipantInfo.ComplianceBuy.DateOfBirth
             .WicStatusCode = Me.ctlParticipantInfo.ComplianceBuy.WicStatusCode
+            .GenderCode = ""
             ' Every status except infant and child is recorded as female. Breastfeeding also adds
             ' a postpartum infant with breastfeeding code "1".
             If Not Enums.WicStatusCode.Infant = .WicStatusCode _
@@ -152,7 +153,9 @@ Public Class frmComplianceBuyNewEBA
                     If mParticipant.PostPartumInfants Is Nothing Then
                         mParticipant.PostPartumInfants = New WIC.Participant.PostPartumInfants
                     End If
-                    mParticipant.PostPartumInfants.Add(postPartumInfant)
+                    If mParticipant.PostPartumInfants.Count = 0 Then
+                        mParticipant.PostPartumInfants.Add(postPartumInfant)
+                    End If
                 End If
             End If
         End With
@@ -276,6 +279,7 @@ Public Class frmComplianceBuyNewEBA
             ' mHouseHold stays set, so the next Create EBA click reuses the saved household
             ' instead of saving another one.
             mEBTSetup = frmEBTHouseholdDemo.ShowDialog() = System.Windows.Forms.DialogResult.OK
+            frmEBTHouseholdDemo.Dispose()
             If mEBTSetup = False Then
                 mParticipant.Household = Nothing
 
