@@ -99,6 +99,29 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal(250D, CDec(mServices.NewCentralHelper().ExecuteScalar("SELECT CHECKAMOUNT FROM VENDORCOLLECTION WHERE COLLECTIONID = " & occurrence.OccurenceID)))
     End Sub
 
+    ''' <summary>VF2 Collection added below an event with no summary rows (frmCollection): Down and Up in the empty summary
+    ''' grid throw nothing.</summary>
+    <Fact>
+    Public Sub DownAndUpInAnEmptyCollectionSummaryThrowNothing()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        Dim info = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        Dim thrown As Exception = Nothing
+        BoxesClosed(Sub()
+                        Using window As New WIC.Windows.Vendor.frmCollection(info, #1/1/2000#, #12/31/2099#, Nothing, New VendorEvent With {.VendorId = "101"})
+                            window.Occurence = New FollowupActivity With {.VendorId = "101", .Type = FollowupActivitiesTypeEnum.Collection, .StartDate = Date.Today}
+                            window.Mode = WIC.Windows.Common.FormModeTypeEnum.Add
+                            window.Show()
+                            Dim grid = Find(Of DataGridView)(window, "dgvSummary")
+                            For Each key In {Keys.Down, Keys.Up}
+                                thrown = If(thrown, Record.Exception(Sub() GetType(WIC.Windows.Vendor.frmCollection).GetMethod("dgvSummary_PreviewKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(window, {grid, New PreviewKeyDownEventArgs(key)})))
+                            Next
+                        End Using
+                    End Sub)
+
+        Assert.Null(thrown)
+    End Sub
+
     ''' <summary>VF2 Probation > OK with two reasons (frmProbation), then Details: the reasons grid lists both.</summary>
     <Fact>
     Public Sub AProbationsDetailsListItsReasons()
