@@ -448,6 +448,18 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(New System.Drawing.Size(40, 10), saved.SignatureImage.Size)
     End Sub
 
+    ''' <summary>V12 Compliance Buy Benefits (064 frmComplianceBuyManagement), benefits starting on the first day of the month: a
+    ''' first date to use in February with one month ends on February's last day.</summary>
+    <Fact>
+    Public Sub AFebruaryComplianceBuyBenefitEndsOnFebruarysLastDay()
+        Using form As New WIC.Windows.Vendor.frmComplianceBuyManagement()
+            CObj(form.Controls.Find("uccFDTU", True).Single()).Value = #2/10/2027#
+            CType(form.Controls.Find("rb1Month", True).Single(), System.Windows.Forms.RadioButton).Checked = True
+
+            Assert.Equal("02/28/2027", form.Controls.Find("lblLDTU", True).Single().Text)
+        End Using
+    End Sub
+
     ''' <summary>V8: a peer group's assessment options (frmPeerGroupAssessmentOptions) are saved for it alone: the eight
     ''' selection variables are offered to both peer groups, the sales volume range saved for Small stores only.</summary>
     <Fact>
