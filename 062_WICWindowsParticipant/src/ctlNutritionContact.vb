@@ -1048,7 +1048,6 @@ Public Class ctlNutritionContact
                             Me.Refresh()
                             RestoreNodeStates(True)
                         End If
-                        .Dispose()
 
                     End With
                 ElseIf mContactMethod.StartsWith(GoalSetting) Then

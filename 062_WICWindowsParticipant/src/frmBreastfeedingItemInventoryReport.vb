@@ -218,25 +218,6 @@ Public Class frmBreastfeedingItemInventoryReport
 
     End Function
 
-    '********************************************************************************
-    'Name: CopyReportListItem
-    'Description: Returns a separate shallow copy of a report list item.
-    '********************************************************************************
-    Private Shared Function CopyReportListItem(ByVal source As WIC.Inventory.InventoryReportListItem) As WIC.Inventory.InventoryReportListItem
-        Dim lCopy As New WIC.Inventory.InventoryReportListItem
-        For Each lProp As System.Reflection.PropertyInfo In GetType(WIC.Inventory.InventoryReportListItem).GetProperties()
-            If lProp.CanRead AndAlso lProp.CanWrite AndAlso lProp.GetIndexParameters().Length = 0 Then
-                lProp.SetValue(lCopy, lProp.GetValue(source, Nothing), Nothing)
-            End If
-        Next
-        For Each lField As System.Reflection.FieldInfo In GetType(WIC.Inventory.InventoryReportListItem).GetFields()
-            If Not lField.IsInitOnly AndAlso Not lField.IsLiteral AndAlso Not lField.IsStatic Then
-                lField.SetValue(lCopy, lField.GetValue(source))
-            End If
-        Next
-        Return lCopy
-    End Function
-
 
     ''' <summary>
     ''' Fetches breastfeeding inventory for the selected items and builds detail or summary
@@ -281,7 +262,7 @@ Public Class frmBreastfeedingItemInventoryReport
                     'For each recorded transaction for the item create a new line for a detail report.
                     For Each linventoryReceivedItem As WIC.Inventory.InventoryReceivedItem In linventoryReceivedListItems
                         Dim linventoryReportListItemTemp As New WIC.Inventory.InventoryReportListItem
-                        linventoryReportListItemTemp = CopyReportListItem(lInventoryReportListItem)
+                        linventoryReportListItemTemp = CType(lInventoryReportListItem.Copy(), WIC.Inventory.InventoryReportListItem)
                         linventoryReportListItemTemp.ReceivedDate = linventoryReceivedItem.ReceivedDate
                         linventoryReportListItemTemp.UnitsReceived = linventoryReceivedItem.Quantity
                         linventoryReportListItemsforDetailsReport.Add(linventoryReportListItemTemp)

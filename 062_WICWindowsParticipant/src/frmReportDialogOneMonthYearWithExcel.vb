@@ -449,7 +449,7 @@ Partial Public Class frmReportDialogOneMonthYearWithExcel
         ' Backspace (character 8) always passes. Any other typed character is rejected once the
         ' box already holds four characters outside the selection, which keeps the typed year at four digits.
         If Asc(e.KeyChar) <> 8 Then
-            If nudYear.Text.Length - YearSelectionLength() > 3 Then
+            If nudYear.Text.Length - nudYear.Controls.OfType(Of TextBoxBase)().Sum(Function(box) box.SelectionLength) > 3 Then
                 e.Handled = True
             Else
                 e.Handled = False
@@ -457,15 +457,6 @@ Partial Public Class frmReportDialogOneMonthYearWithExcel
         End If
 
     End Sub
-    Private Function YearSelectionLength() As Integer
-        For Each c As Control In nudYear.Controls
-            If TypeOf c Is TextBoxBase Then
-                Return CType(c, TextBoxBase).SelectionLength
-            End If
-        Next
-        Return 0
-    End Function
-
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
 
         Try

@@ -354,7 +354,7 @@ Public Class frmSelectOtherMember
             ' Choosing the participant this process already shows never starts a second process.
             If stateId = memberStateWicId Then
                 CurrentProcess = Diagnostics.Process.GetCurrentProcess()
-                iHwnd = If(Type.GetType("Mono.Runtime") Is Nothing, CurrentProcess.MainWindowHandle, Application.OpenForms(0).Handle)
+                iHwnd = CurrentProcess.MainWindowHandle
                 iResult = OpenIcon(iHwnd)
                 iResult = SetForegroundWindow(iHwnd)
 
