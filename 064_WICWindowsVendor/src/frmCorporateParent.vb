@@ -174,10 +174,11 @@ Public Class frmCorporateParent
         For Each Row As WIC.Utilities.dsAddressesAndContacts.AddressesRow In mWorkingCorporateAddresses.Rows
 
             ' The grid shows ZIP+4 with a dash, e.g. 123456789 becomes 12345-6789.
-            If Not Row.ZIPCode.Contains("-") AndAlso Row.ZIPCode.Length > 0 Then
+            If Not Row.ZIPCode.Contains("-") AndAlso Row.ZIPCode.Length > 5 Then
+                Dim wasUnchanged As Boolean = (Row.RowState = DataRowState.Unchanged)
                 Row.ZIPCode = Row.ZIPCode.Insert(5, "-")
 
-                If Row.RowState = DataRowState.Unchanged Then
+                If wasUnchanged Then
                     Row.AcceptChanges()
                 End If
             End If
@@ -358,7 +359,7 @@ Public Class frmCorporateParent
                     rules.Add(LevelTypeEnum.Information, ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.EmailAddressIsInvalid).Replace("{Control Label}", lblEmailAddress.Text), "", txtEmailAddress.Tag)
                 End If
             ElseIf ParamMgr.IsFieldRequired("Owner Information", "RequireEmail") Then
-                rules.Add(LevelTypeEnum.Information, ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.ValueMustBeLengthOfN).Replace("{control label}", lblEmailAddress.Text), "", txtEmailAddress.Tag)
+                rules.Add(LevelTypeEnum.Information, ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.RequiredFieldMissing).Replace("{Control Label}", lblEmailAddress.Text), "", txtEmailAddress.Tag)
             End If
             If txtHeadquarterId.Text.Trim.Length = 0 AndAlso _
                 ParamMgr.IsFieldRequired("Owner Information", "RequireHeadquartersId") Then
@@ -424,40 +425,8 @@ Public Class frmCorporateParent
             AddressCrossRefNumber = -1
         End If
 
-        ' Empty table: add both rows, then accept so the placeholders are not pending inserts.
-        If table.Rows.Count = 0 Then
-            row = table.NewAddressesRow
-            With row
-                .TableName = "CorpPrnt"
-                .TableKey = mCorporateParent.CorporateParentId
-                .AddressType = ("Mail")
-                For idx = 0 To addressTypes.Count - 1
-                    If addressTypes(idx).ExternalID = "MAIL" Then
-                        .AddressTypeDesc = addressTypes(idx).Description
-                        Exit For
-                    End If
-                Next
-                .AddressCrossRefID = AddressCrossRefNumber
-            End With
-            AddressCrossRefNumber = AddressCrossRefNumber - 1
-            table.AddAddressesRow(row)
-            row = table.NewAddressesRow
-            With row
-                .TableName = "CorpPrnt"
-                .TableKey = mCorporateParent.CorporateParentId
-                .AddressType = ("Phys")
-                For idx = 0 To addressTypes.Count - 1
-                    If addressTypes(idx).ExternalID = "PHYS" Then
-                        .AddressTypeDesc = addressTypes(idx).Description
-                        Exit For
-                    End If
-                Next
-                .AddressCrossRefID = AddressCrossRefNumber
-            End With
-            AddressCrossRefNumber = AddressCrossRefNumber - 1
-            table.AddAddressesRow(row)
-            table.AcceptChanges()
-        ElseIf table.Rows.Count = 1 And table(0).AddressType.ToUpper = "PHYS" Then
+        ' No mailing and no physical row: add both, then accept so the placeholders are not pending inserts.
+        If table.Select("AddressType = 'Mail'").Length = 0 AndAlso table.Select("AddressType = 'Phys'").Length = 0 Then
             row = table.NewAddressesRow
             With row
                 .TableName = "CorpPrnt"
@@ -474,7 +443,40 @@ Public Class frmCorporateParent
             AddressCrossRefNumber = AddressCrossRefNumber - 1
             table.AddAddressesRow(row)
             row.AcceptChanges()
-        ElseIf table.Rows.Count = 1 Then
+            row = table.NewAddressesRow
+            With row
+                .TableName = "CorpPrnt"
+                .TableKey = mCorporateParent.CorporateParentId
+                .AddressType = ("Phys")
+                For idx = 0 To addressTypes.Count - 1
+                    If addressTypes(idx).ExternalID = "PHYS" Then
+                        .AddressTypeDesc = addressTypes(idx).Description
+                        Exit For
+                    End If
+                Next
+                .AddressCrossRefID = AddressCrossRefNumber
+            End With
+            AddressCrossRefNumber = AddressCrossRefNumber - 1
+            table.AddAddressesRow(row)
+            row.AcceptChanges()
+        ElseIf table.Select("AddressType = 'Mail'").Length = 0 Then
+            row = table.NewAddressesRow
+            With row
+                .TableName = "CorpPrnt"
+                .TableKey = mCorporateParent.CorporateParentId
+                .AddressType = ("Mail")
+                For idx = 0 To addressTypes.Count - 1
+                    If addressTypes(idx).ExternalID = "MAIL" Then
+                        .AddressTypeDesc = addressTypes(idx).Description
+                        Exit For
+                    End If
+                Next
+                .AddressCrossRefID = AddressCrossRefNumber
+            End With
+            AddressCrossRefNumber = AddressCrossRefNumber - 1
+            table.AddAddressesRow(row)
+            row.AcceptChanges()
+        ElseIf table.Select("AddressType = 'Phys'").Length = 0 Then
             row = table.NewAddressesRow
             With row
                 .TableName = "CorpPrnt"
@@ -669,6 +671,7 @@ Public Class frmCorporateParent
                         address.AddressCrossRefID = minContactCrossRefId
                         mWorkingOwnerAddresses.ImportRow(address)
                     End If
+                    mCorporateParent.AddressesAndContacts.Addresses.ImportRow(address)
                 Next
             End If
             ' Restores the unfiltered view of the corporate addresses grid.
@@ -812,7 +815,7 @@ Public Class frmCorporateParent
                                 Case Else
                                     frmAddr.CtlAddressManager1.DisplayType = ctlAddressManager.DisplayTypes.Generic
                             End Select
-                            frmAddr.CtlAddressManager1.SavesToDatabase = False
+                            frmAddr.CtlAddressManager1.SavesToDatabase = True
                             If frmAddr.ShowDialog(Me) = DialogResult.OK Then
                                 Dim addressCrossReference As WIC.Common.AddressCrossRef
                                 ' The edited row takes all values from the dialog. Other rows
@@ -854,7 +857,7 @@ Public Class frmCorporateParent
                                     End If
 
                                     ' Rows leave the loop with a dashed ZIP for display.
-                                    If Addr.ZIPCode.Length > 0 AndAlso Not Addr.ZIPCode.Contains("-") Then
+                                    If Addr.ZIPCode.Length > 5 AndAlso Not Addr.ZIPCode.Contains("-") Then
                                         Addr.ZIPCode = Addr.ZIPCode.Insert(5, "-")
                                     End If
                                 Next
@@ -893,7 +896,7 @@ Public Class frmCorporateParent
                                 ' dashed again and accepted so no row is left pending.
                                 mWorkingCorporateAddresses.RejectChanges()
                                 For Each Row As WIC.Utilities.dsAddressesAndContacts.AddressesRow In mWorkingCorporateAddresses
-                                    If Row.ZIPCode.Length > 0 AndAlso Not Row.ZIPCode.Contains("-") Then
+                                    If Row.ZIPCode.Length > 5 AndAlso Not Row.ZIPCode.Contains("-") Then
                                         Row.ZIPCode = Row.ZIPCode.Insert(5, "-")
                                     End If
                                     Row.AcceptChanges()
