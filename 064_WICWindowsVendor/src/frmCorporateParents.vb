@@ -196,8 +196,8 @@ Public Class frmCorporateParents
                 telephoneBld.Append(telephone.Substring(3, 3))
 
             End If
-            '// Add a hyphen and the last four digits
-            If telephone.Length >= 10 Then
+            '// Add a hyphen and the remaining digits
+            If telephone.Length > 6 Then
                 telephoneBld.Append("-")
                 telephoneBld.Append(telephone.Substring(6))
 
