@@ -100,9 +100,9 @@ Public Class frmCorrectiveActionPlan
             ' Map properties
             oCorrectiveActionPlan = New WIC.Vendor.CorrectiveActionPlan()
 
-            ' Parses the displayed text, not Value. A text that does not convert throws, is
-            ' handled below, and leaves the dialog open without saving.
-            oCorrectiveActionPlan.PlanDate = CType(uccActionDate.Text, Date)
+            ' Uses Value, not the displayed text, so the culture's date format does not matter.
+            ' A value that does not convert throws, is handled below, and leaves the dialog open without saving.
+            oCorrectiveActionPlan.PlanDate = CType(uccActionDate.Value, Date)
             oCorrectiveActionPlan.VendorID = MyBase.mOccurence.VendorId
             oCorrectiveActionPlan.Comments = txtComments.Text
 
