@@ -113,8 +113,8 @@ Public Class frmCostContainmentCertificationCriteria
                 toDateIsValid = False
             End If
 
-            ' btnOK_Click disabled both buttons before calling here and does not re-enable them,
-            ' so they are re-enabled before throwing.
+            ' btnOK_Click disabled both buttons before calling here, so they are re-enabled
+            ' before throwing.
             If rules.Count > 0 Then
                 Me.Focus()
                 btnOK.Enabled = True
@@ -247,10 +247,12 @@ Public Class frmCostContainmentCertificationCriteria
             RaiseEvent CriteriaProvided(Me, EventArgs.Empty)
 
         Catch ex As Exception
-            HandleException(ex, Me.Text)
-        Finally
+            gbSelectDates.Enabled = True
+            btnOK.Enabled = True
+            btnCancel.Enabled = True
             Call EnableCloseButton(Me.Handle)
             Refresh()
+            HandleException(ex, Me.Text)
         End Try
 
     End Sub
@@ -311,7 +313,7 @@ Public Class frmCostContainmentCertificationCriteria
             ' Both texts must parse as dates before the values are compared. OK is only ever
             ' enabled here, never disabled.
             If IsDate(uccFrom.Text) AndAlso IsDate(uccTo.Text) Then
-                If uccFrom.Value <= uccTo.Value Then
+                If CDate(uccFrom.Text) <= CDate(uccTo.Text) Then
                     btnOK.Enabled = True
                     SetCriteria(trigger)
                 End If
@@ -414,7 +416,7 @@ Public Class frmCostContainmentCertificationCriteria
 
     Private Declare Function GetSystemMenu Lib "user32" (ByVal hWnd As IntPtr, ByVal bRevert As Boolean) As IntPtr
     Private Declare Function GetMenuItemCount Lib "user32" (ByVal hMenu As IntPtr) As Integer
-    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Long) As IntPtr
+    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Integer) As IntPtr
     Private Declare Function DrawMenuBar Lib "user32" (ByVal hWnd As IntPtr) As Boolean
 #End Region
 
