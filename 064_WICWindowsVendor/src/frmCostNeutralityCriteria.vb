@@ -37,7 +37,7 @@ Public Class frmCostNeutralityCriteria
 
     Private Declare Function GetMenuItemCount Lib "user32" (ByVal hMenu As IntPtr) As Integer
 
-    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Long) As IntPtr
+    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Integer) As IntPtr
 
     Private Declare Function DrawMenuBar Lib "user32" (ByVal hwnd As IntPtr) As Boolean
 
@@ -295,7 +295,7 @@ Public Class frmCostNeutralityCriteria
     Public Function GetDestinationPath(ByRef destinationPath As String, ByRef reportName As String) As Boolean
 
         ' set destination path and name
-        Dim sfdReportDialog As New SaveFileDialog
+        Using sfdReportDialog As New SaveFileDialog
 
         With sfdReportDialog
             .FileName = destinationPath
@@ -321,6 +321,7 @@ Public Class frmCostNeutralityCriteria
             Return (Result <> System.Windows.Forms.DialogResult.Cancel)
 
         End With
+        End Using
 
     End Function
 
@@ -454,9 +455,9 @@ Public Class frmCostNeutralityCriteria
         Catch ex As Exception
 
             Me.HandleException(ex, Me.Text)
+            EnableCloseButton(Me.Handle)
 
         Finally
-            EnableCloseButton(Me.Handle)
             Me.Refresh()
 
         End Try
@@ -589,6 +590,7 @@ Public Class frmCostNeutralityCriteria
         ' Raised so the date and combo values written below do not fire the change handlers and
         ' re-enter DetectCriteria. The handlers resume once it is cleared at the end.
         mBlockingEntry = True
+        Try
         Select Case trigger
             Case CriteriaTrigger.QuarterChanged, CriteriaTrigger.YearChanged
                 SetCriteriaByQuarter()
@@ -596,7 +598,9 @@ Public Class frmCostNeutralityCriteria
                 SetCriteriaByDate()
         End Select
         lblCurrentStep.Hide()
+        Finally
         mBlockingEntry = False
+        End Try
 
     End Sub
 
@@ -793,7 +797,7 @@ Public Class frmCostNeutralityCriteria
         Try
             e.Result = GetQuartersBasisDate()
         Catch ex As Exception
-            HandleException(ex, Me.Text)
+            Throw
         Finally
         End Try
 
@@ -838,6 +842,8 @@ Public Class frmCostNeutralityCriteria
         Catch ex As Exception
 
             HandleException(ex, Me.Text)
+            btnCancel.Enabled = True
+            EnableCloseButton(Me.Handle)
 
         Finally
         End Try
