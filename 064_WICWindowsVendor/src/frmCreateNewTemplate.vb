@@ -826,7 +826,12 @@ Public Class frmCreateNewTemplate
                                                  ByVal e As EventArgs) Handles lstAvailable.SelectedIndexChanged
     Dim changed As Boolean = False
     Try
-      EnableDisableControls()
+      RemoveHandlers()
+      Try
+        EnableDisableControls()
+      Finally
+        AddHandlers()
+      End Try
 
       ' The checkbox is brought in line with the current selection. Its handler is detached only
       ' while Checked is set, so that setting it does not select or clear the whole list.
@@ -860,7 +865,12 @@ Public Class frmCreateNewTemplate
                                                ByVal e As EventArgs) Handles lstSelected.SelectedIndexChanged
     Dim changed As Boolean = False
     Try
-      EnableDisableControls()
+      RemoveHandlers()
+      Try
+        EnableDisableControls()
+      Finally
+        AddHandlers()
+      End Try
 
       If chkSelectAllSelected.Checked = True AndAlso lstSelected.Items.Count <> lstSelected.SelectedIndices.Count Then
         ' Remove Event Handler
