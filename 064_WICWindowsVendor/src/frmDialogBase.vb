@@ -183,9 +183,9 @@ Partial Public Class frmDialogBase
 
         Dim fieldCtl As System.Windows.Forms.Control
         For Each fieldCtl In BaseCtl.Controls
-            ' Any control with children is recursed into and is never itself enabled or disabled,
-            ' so only leaf controls change.
-            If fieldCtl.Controls.Count > 0 Then
+            ' Any control with children, other than a grid, is recursed into and is never itself
+            ' enabled or disabled, so only leaf controls and grids change.
+            If fieldCtl.Controls.Count > 0 AndAlso fieldCtl.GetType().Name <> GetType(System.Windows.Forms.DataGridView).Name Then
                 EnableAllFields(Enable, fieldCtl)
             Else
                 ' The form's cancel button is left alone so a locked dialog can still be closed.
