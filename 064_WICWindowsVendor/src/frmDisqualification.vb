@@ -148,7 +148,7 @@ Public Class frmDisqualification
             End If
 
             If Me.uccBankDisqualificationDate.Text Is String.Empty Then
-                Me.mBrokenRules.Add(Rule.LevelTypeEnum.Break, rm.GetString(10024).Replace("{Control Label}", Me.lblBankDisqualificationDate.Text), "", CStr(Me.uccBankDisqualificationDate.Tag))
+                Me.mBrokenRules.Add(Rule.LevelTypeEnum.Break, rm.GetString(10032).Replace("{Control Label}", Me.lblBankDisqualificationDate.Text), "", CStr(Me.uccBankDisqualificationDate.Tag))
             Else
                 If Not IsDate(Me.uccBankDisqualificationDate.Text) Then
                     Me.mBrokenRules.Add(Rule.LevelTypeEnum.Break, rm.GetString(10638), "", CStr(Me.uccBankDisqualificationDate.Tag))
