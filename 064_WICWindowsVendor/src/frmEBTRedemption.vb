@@ -541,8 +541,11 @@ Public Class frmEBTRedemption
     End If
 
     Me.Cursor = Cursors.WaitCursor
-    CreateExcelWorkbook(filename, sheets, currentDataSet, True)
-    Me.Cursor = Cursors.Default
+    Try
+      CreateExcelWorkbook(filename, sheets, currentDataSet, True)
+    Finally
+      Me.Cursor = Cursors.Default
+    End Try
 
   End Sub
 
@@ -586,7 +589,7 @@ Public Class frmEBTRedemption
     ElseIf cccEnddate.Value Is Nothing OrElse cccEnddate.Value Is DBNull.Value Then
       MsgBox("An entry is required for Purchase End Dt.", MsgBoxStyle.Exclamation, formTitle)
       Return False
-    ElseIf CDate(cccStartDate.Value) >= CDate(cccEnddate.Value) Then
+    ElseIf CDate(cccStartDate.Value) > CDate(cccEnddate.Value) Then
       MsgBox("The Purchase End Dt must be greater than or equal to the Purchase Start Dt.", MsgBoxStyle.Exclamation, formTitle)
       Return False
     ElseIf lbReportFields.Items.Count = 0 Then
@@ -809,6 +812,7 @@ Public Class frmEBTRedemption
       End If
 
       Dim frm As New frmEBTLoadParameters(Me.Icon)
+      Try
       If frm.ShowDialog = DialogResult.OK AndAlso frm.SelectedParameter IsNot Nothing Then
         ' Both lists are replaced from the file. Entries must be display names known to
         ' columnRelation, or the next search fails.
@@ -863,8 +867,10 @@ Public Class frmEBTRedemption
         End Select
 
       End If
-      frm.Dispose()
-      frm = Nothing
+      Finally
+        frm.Dispose()
+        frm = Nothing
+      End Try
 
     Catch ex As Exception
       HandleException(ex, Me.Text)
@@ -900,8 +906,11 @@ Public Class frmEBTRedemption
           Dim FromFileStream As New System.IO.StreamReader(Application.StartupPath & "\Parameters.xml")
           ' A file that cannot be deserialized throws here. The error is reported and nothing is
           ' saved.
-          existingParameters = CType(xmlSerializer.Deserialize(FromFileStream), List(Of EBTRedemptionParameter))
-          FromFileStream.Close()
+          Try
+            existingParameters = CType(xmlSerializer.Deserialize(FromFileStream), List(Of EBTRedemptionParameter))
+          Finally
+            FromFileStream.Close()
+          End Try
         End If
 
         ' The name dialog is shown again until a usable name is entered or the user cancels. On
