@@ -350,7 +350,9 @@ Public Class frmEducationalBuy
                     lstrFoodInstrumentComplianceFulfilled = lstrComplianceBuyInfo.Substring(lstrComplianceBuyInfo.IndexOf(",") + 1)
                     lstrFoodInstrumentSerialNumber = lstrComplianceBuyInfo.Substring(0, lstrComplianceBuyInfo.IndexOf(","))
 
-                    If lstrFoodInstrumentComplianceFulfilled.ToUpper = "Y" Then
+                    If lstrFoodInstrumentComplianceFulfilled.ToUpper = "Y" _
+                       AndAlso Not (mEducationalBuy.EducationalBuyID <> 0 _
+                       AndAlso txtFoodInstrumentID.Text.Trim = ("" & mEducationalBuy.FoodInstrumentID).Trim) Then
                         mCheckAlreadyUsed = True
                     Else
                         mCheckAlreadyUsed = False
@@ -421,6 +423,7 @@ Public Class frmEducationalBuy
                     ServiceAgents.ServiceInstance.VendorServices.SaveComplianceBuyFI(lstrFoodInstrumentSerialNumber, "Y")
                 End If
             Else
+                mEducationalBuy.EducationalBuyDate = uccBuyDate.Value
                 mEducationalBuy.NoteText = txtNotes.Text
                 mEducationalBuy.StaffID = cboStaffID.SelectedValue
                 mEducationalBuy.Cashier = txtCashier.Text
