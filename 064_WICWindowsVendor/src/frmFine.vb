@@ -848,7 +848,11 @@ Public Class frmFine
                     'convert to ordinal value
                     Select Case occurrenceOrdinal
                         Case "0"
-                            data_Row.Item(dgvViolCols.Occurrence.Split("|")(1)) = ""
+                            If strOccurrenceCount = "0" Then
+                                data_Row.Item(dgvViolCols.Occurrence.Split("|")(1)) = ""
+                            Else
+                                data_Row.Item(dgvViolCols.Occurrence.Split("|")(1)) = strOccurrenceCount + "th"
+                            End If
                         Case "1"
                             If strOccurrenceCount = "11" Then
                                 data_Row.Item(dgvViolCols.Occurrence.Split("|")(1)) = strOccurrenceCount + "th"
