@@ -18,7 +18,8 @@ Public Class frmFineCollected
         ServicesURL = System.Configuration.ConfigurationManager.AppSettings("Wic.ServicesURL")
 
         ' Only the file name of Url is kept and joined to the configured services base.
-        Return System.IO.Path.Combine(ServicesURL, System.IO.Path.GetFileName(Url))
+        If Not ServicesURL.EndsWith("/") Then ServicesURL &= "/"
+        Return ServicesURL & System.IO.Path.GetFileName(Url)
     End Function
 
     Private Sub Initialize()
@@ -177,7 +178,7 @@ Public Class frmFineCollected
 
         ' KeyPreview lets the form see Enter (code 13) before the focused control, so Enter runs
         ' the OK path.
-        If Asc(e.KeyChar) = CDbl(EnterKey) Then
+        If Asc(e.KeyChar) = CDbl(EnterKey) AndAlso Mode <> WIC.Windows.Common.FormModeTypeEnum.Read Then
             btnOK_Click(sender, e)
         End If
 
