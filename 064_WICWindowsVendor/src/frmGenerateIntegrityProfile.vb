@@ -40,8 +40,8 @@ Public Class frmGenerateIntegrityProfile
             Dim federalFiscalYear As Integer = CInt(Me.nudFederalFiscalYear.Text)
             ' Federal fiscal year N runs from October 1 of N-1 through September 30 of N. The
             ' end date is taken as the day before October 1 of N.
-            Dim fromDate As DateTime = Convert.ToDateTime(10.ToString & "/01/" & (federalFiscalYear - 1).ToString)
-            Dim toDate As DateTime = Convert.ToDateTime(10.ToString & "/01/" & federalFiscalYear.ToString)
+            Dim fromDate As DateTime = New DateTime(federalFiscalYear - 1, 10, 1)
+            Dim toDate As DateTime = New DateTime(federalFiscalYear, 10, 1)
             toDate = toDate.AddDays(-1)
 
             Dim reportType As String = "MONTHEND"
@@ -227,7 +227,9 @@ Public Class frmGenerateIntegrityProfile
                 Else
                     line.Append(Space(8))
                     line.Append(Space(40))
-                    line.Append((tipReportListItem.PhysicalAddress1.Trim & " " & tipReportListItem.PhysicalAddress2.Trim).Trim.PadRight(40))
+                    addressPortion = (tipReportListItem.PhysicalAddress1.Trim & " " & tipReportListItem.PhysicalAddress2.Trim).Trim
+                    If addressPortion.Length > 40 Then addressPortion = addressPortion.Substring(0, 40)
+                    line.Append(addressPortion.PadRight(40))
                 End If
 
                 ' CITY
@@ -791,11 +793,17 @@ Public Class frmGenerateIntegrityProfile
             Throw ex
         Finally
             outputRange = Nothing
+            If worksheet IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(worksheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(worksheet)
             worksheet = Nothing
+            If workbook IsNot Nothing Then
+                workbook.Close(False)
+                If System.Runtime.InteropServices.Marshal.IsComObject(workbook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
+            End If
             workbook = Nothing
             ' Quit runs on failure too, so the hidden Excel instance does not stay open.
             If Not excelApplication Is Nothing Then
                 excelApplication.Quit()
+                If System.Runtime.InteropServices.Marshal.IsComObject(excelApplication) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApplication)
             End If
             excelApplication = Nothing
         End Try
