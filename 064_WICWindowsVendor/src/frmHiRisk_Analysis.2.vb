@@ -98,7 +98,7 @@ Partial Public Class frmHiRisk_Analysis
     Private mFromInvestigation As Boolean = False
     Public WriteOnly Property FromInvestigation() As Boolean
         Set(ByVal value As Boolean)
-            mFromInvestigation = True
+            mFromInvestigation = value
         End Set
     End Property
 
