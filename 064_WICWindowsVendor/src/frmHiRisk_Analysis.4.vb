@@ -187,7 +187,7 @@ Partial Public Class frmHiRisk_Analysis
 
                             Else
                                 If CType(row.Cells(i).Value, Boolean) = True Then
-                                    Dim text As String = hc.Tip & ". " & "Manualy selected."
+                                    Dim text As String = hc.Tip & ". " & "Manually selected."
                                     resultNotes = resultNotes & text & vbCrLf
                                 End If
                             End If
@@ -203,7 +203,7 @@ Partial Public Class frmHiRisk_Analysis
                     ' in the dictionary entry. A vendor missing from mdicFail throws
                     ' KeyNotFoundException.
                     tiplist = mdicFail(slVendorID)
-                    If mlstVendorIdsRandomlySelected.Contains(slVendorID) Then
+                    If mlstVendorIdsRandomlySelected.Contains(slVendorID) AndAlso Not tiplist.Contains("W") Then
                         tiplist.Add("W")
                     End If
 
@@ -303,8 +303,8 @@ Partial Public Class frmHiRisk_Analysis
                 MsgBox("You do not have sufficient permission to Assign Random Risk.  Please contact your supervisor.", MsgBoxStyle.Exclamation, "Assign Random Risk")
                 Exit Sub
             End If
+            Dim frm As frmHiRisk_AnalysisRandom = Nothing
             Try
-                Dim frm As frmHiRisk_AnalysisRandom
 
                 frm = New frmHiRisk_AnalysisRandom(lblHiRiskNum.Text, lblVendorsNum.Text, lblHiRiskPerc.Text)
                 frm.StartPosition = FormStartPosition.CenterScreen
@@ -362,9 +362,9 @@ Partial Public Class frmHiRisk_Analysis
                     Dim cnt As Integer = 0
                     Do While intVendorsToHaveRiskAssigned > 0
                         ' Random.Next excludes its upper bound, so the draw falls in 0 to
-                        ' totalWeight - 2. If this loop runs, the count check has already ensured
+                        ' totalWeight - 1. If this loop runs, the count check has already ensured
                         ' that weights is not empty.
-                        Dim randomNumber As Integer = rnd.Next(0, totalWeight - 1)
+                        Dim randomNumber As Integer = rnd.Next(0, totalWeight)
                         ' Keys iterate in ascending order, so the first key at or above the draw
                         ' belongs to the vendor whose range holds it.
                         For Each key As Integer In weights.Keys
@@ -408,11 +408,11 @@ Partial Public Class frmHiRisk_Analysis
                         End If
                     Next
                 End If
-                frm.Dispose()
 
             Catch ex As Exception
                 HandleException(ex, Me.Text)
             Finally
+                If frm IsNot Nothing Then frm.Dispose()
                 Cursor = Cursors.Default
             End Try
         Catch ex As Exception
