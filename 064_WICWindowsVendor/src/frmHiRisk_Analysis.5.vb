@@ -222,7 +222,7 @@ Partial Public Class frmHiRisk_Analysis
             Dim Name As String = dgvc.Name
             If Me.mdicCriteriasByTip.ContainsKey(Name) Then
 
-                dgvc.Tag = Me.mdicCriteriasByTip(Name).SortOrder
+                dgvc.Tag = mFirstTipColumn + Me.mdicCriteriasByTip(Name).SortOrder
             End If
         Next
 

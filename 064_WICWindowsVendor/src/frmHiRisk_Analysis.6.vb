@@ -390,21 +390,21 @@ Partial Public Class frmHiRisk_Analysis
                 If col.Visible Then
 
                     ' The ID columns are exported as raw text with the "@" text format, so their
-                    ' values are not turned into numbers. The format key is the grid's own column
-                    ' index plus one, not the display position. mFormats is kept between exports,
+                    ' values are not turned into numbers. The format key is the column's position
+                    ' in the exported table plus one. mFormats is kept between exports,
                     ' and each key is added only once.
                     If col.HeaderText.Replace(" ", "_") = "Vendor_ID" Or col.HeaderText.Replace(" ", "_") = "Stamp_Number" Then
                         If row.Cells(col.Name).Value Is Nothing Then
                             r(col.HeaderText.Replace(" ", "_")) = ""
                             'set the vendor ids to be text fields..
-                            If mFormats.ContainsKey(col.Index + 1) = False Then
-                                mFormats.Add(col.Index + 1, "@")
+                            If mFormats.ContainsKey(dt.Columns(col.HeaderText.Replace(" ", "_")).Ordinal + 1) = False Then
+                                mFormats.Add(dt.Columns(col.HeaderText.Replace(" ", "_")).Ordinal + 1, "@")
                             End If
                         Else
                             r(col.HeaderText.Replace(" ", "_")) = row.Cells(col.Name).Value.ToString
                             'set the vendor ids to be text fields..
-                            If mFormats.ContainsKey(col.Index + 1) = False Then
-                                mFormats.Add(col.Index + 1, "@")
+                            If mFormats.ContainsKey(dt.Columns(col.HeaderText.Replace(" ", "_")).Ordinal + 1) = False Then
+                                mFormats.Add(dt.Columns(col.HeaderText.Replace(" ", "_")).Ordinal + 1, "@")
                             End If
                         End If
                     Else
@@ -455,11 +455,11 @@ Partial Public Class frmHiRisk_Analysis
     End Sub
 
     ''' <summary>
-    ''' DisplayIndex is renumbered 0..n-1 in the current display order. The Tag values are not read
-    ''' here.
+    ''' DisplayIndex is renumbered 0..n-1, ordering test columns by their Tag and other columns by
+    ''' their current display index.
     ''' </summary>
     Private Sub SortColumns()
-        Dim ColumnsSorted As List(Of DataGridViewColumn) = (From c As DataGridViewColumn In dgv.Columns Order By c.DisplayIndex Ascending Select c Distinct).ToList
+        Dim ColumnsSorted As List(Of DataGridViewColumn) = (From c As DataGridViewColumn In dgv.Columns Order By If(TypeOf c.Tag Is Integer, CInt(c.Tag), c.DisplayIndex) Ascending, c.DisplayIndex Ascending Select c Distinct).ToList
         For ix As Integer = 0 To ColumnsSorted.Count - 1
             ColumnsSorted(ix).DisplayIndex = ix
         Next
