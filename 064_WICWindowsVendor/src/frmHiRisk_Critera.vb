@@ -139,8 +139,8 @@ Public Class frmHiRisk_Critera
                     If ValidateChildren() Then
                         btnOK_Click(Nothing, Nothing)
                     End If
+                    If bFormDirty Then e.Cancel = True
                 Case MsgBoxResult.Cancel
-                    LoadGrid()
                     e.Cancel = True
                     Exit Sub
             End Select
@@ -352,6 +352,7 @@ Public Class frmHiRisk_Critera
                         Dim row As DataGridViewRow = dgv.Rows(dgv.CurrentCell.RowIndex)
                         WriteRowfromCrit(row, Crit)
                         HandleSortOrderChanged(CInt(row.Cells(dgvCols.SortOrder.Name).Value), Owas, e.RowIndex)
+                        bFormDirty = True
                     End If
                     frm.Dispose()
                 End If
