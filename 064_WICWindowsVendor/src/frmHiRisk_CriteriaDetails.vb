@@ -148,7 +148,9 @@ Public Class frmHiRisk_CriteriaDetails
             ' rejects the key if the result is not numeric or exceeds mMaxSortOrder. With a max of
             ' 25, typing 7 after "2" makes "27", so the key is suppressed. When the box is empty
             ' the check is skipped.
-            If Chr(e.KeyValue) >= "0" And Chr(e.KeyValue) <= "9" AndAlso mtbSortOrder.Text.Length > 0 Then
+            Dim keyChar As String = Chr(e.KeyValue)
+            If e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9 Then keyChar = CStr(e.KeyCode - Keys.NumPad0)
+            If keyChar >= "0" And keyChar <= "9" AndAlso mtbSortOrder.Text.Length > 0 Then
                 Dim leftPart As String
                 Dim rightPart As String
                 Dim starting As Integer
@@ -164,7 +166,7 @@ Public Class frmHiRisk_CriteriaDetails
                     starting = mtbSortOrder.Text.Length
                 End If
                 rightPart = mtbSortOrder.Text.Substring(starting)
-                Dim mySorOrder As String = leftPart + Chr(e.KeyValue) + rightPart
+                Dim mySorOrder As String = leftPart + keyChar + rightPart
                 If Not IsNumeric(mySorOrder) OrElse CInt(mySorOrder) > mMaxSortOrder _
                   Then
                     'MSSUP-257 4.9
@@ -226,6 +228,7 @@ Public Class frmHiRisk_CriteriaDetails
 
             For CharacterIndex As Int16 = 0 To CharsToIgnore.Length - 1
                 workVal = workVal.Replace(CharsToIgnore.Substring(CharacterIndex, 1), "")
+                Pattern = Pattern.Replace(CharsToIgnore.Substring(CharacterIndex, 1), "")
             Next CharacterIndex
 
             If workVal.Length > 0 AndAlso Not IsNumeric(workVal) Then
@@ -289,8 +292,8 @@ Public Class frmHiRisk_CriteriaDetails
     Private Sub PopulateClass()
 
         mCriteria.AutoAssign = chkAutoAssign.Checked
-        ' The "%" is removed before Val. Val returns 0 for empty text.
-        mCriteria.Value = Val(mtbValue.Text.Trim.Replace("%", ""))
+        ' The "%", "$" and the mask's currency sign are removed before Val. Val returns 0 for empty text.
+        mCriteria.Value = Val(mtbValue.Text.Trim.Replace("%", "").Replace("$", "").Replace(mtbValue.Culture.NumberFormat.CurrencySymbol, ""))
         mCriteria.Factor = CDec(mtbFactor.Text)
 
         mCriteria.Include = chkInclude.Checked
