@@ -420,6 +420,7 @@ Public Class frmHiRisk_InitiateComplianceInvestigation
                 Me.Close()
 
             Catch ex As Exception
+                mInvestigationRecords.RejectChanges()
                 HandleException(ex, Me.Text)
             End Try
 
@@ -460,6 +461,7 @@ Public Class frmHiRisk_InitiateComplianceInvestigation
                 End If
             End With
             If frmA.ShowDialog <> DialogResult.OK Then
+                frmA.Dispose()
                 Exit Sub
             Else
                 ' Replaces both the tip list and the notes with the analysis results; the Notes
