@@ -163,7 +163,6 @@ Partial Public Class frmInvAud_Entry
                 uccDateOfAudit.Value = mCurrentDate.ToShortDateString
             End If
             mCurrentDate = mAudit.LastDepositDate
-            uccLastDepositDate.Value = mCurrentDate.ToShortDateString
             If mAudit.LastDepositDate <> #12:00:00 AM# Then
                 mCurrentDate = mAudit.LastDepositDate
                 uccLastDepositDate.Value = mCurrentDate.ToShortDateString
