@@ -232,8 +232,7 @@ Partial Public Class frmInvAud_Entry
             ' row in edit mode.
             If mLastValidateFail Then
                 If mLastValidateRow <> e.RowIndex Then
-                    dgvFIs.CurrentCell = dgvFIs(0, mLastValidateRow)
-                    dgvFIs.BeginEdit(True)
+                    Me.BeginInvoke(New MethodInvoker(AddressOf ReturnToFailedRow))
                 End If
             End If
 
@@ -251,6 +250,19 @@ Partial Public Class frmInvAud_Entry
 #End Region
 
 #Region " Helper methods "
+
+    ''' <summary>
+    ''' Moves the user back to the row that failed validation, in edit mode; run after CellEnter
+    ''' has finished.
+    ''' </summary>
+    Private Sub ReturnToFailedRow()
+        Try
+            dgvFIs.CurrentCell = dgvFIs(0, mLastValidateRow)
+            dgvFIs.BeginEdit(True)
+        Catch ex As Exception
+            HandleException(ex, Me.Text)
+        End Try
+    End Sub
 
     ''' <summary>
     ''' Hidden rows count as deleted; the grid is empty unless at least one visible row is not
