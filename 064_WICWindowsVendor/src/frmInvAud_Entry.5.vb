@@ -42,7 +42,7 @@ Partial Public Class frmInvAud_Entry
 
                             If ByUPC Then
                                 'ByUPC
-                                newInvAudEntry.UPCCode = Fixnull(dr(0), TypeCode.Int32)
+                                newInvAudEntry.UPCCode = Fixnull(dr(0), TypeCode.String)
                                 Dim aUPC As New WIC.FoodInstruments.UPC
                                 aUPC = mUPCs.GetUPCItem(newInvAudEntry.UPCCode)
                                 ' A UPC is accepted if it is known and flagged for inventory
@@ -95,13 +95,13 @@ Partial Public Class frmInvAud_Entry
                                 ' value in columns 2 to 4. Rows skipped by Continue For never
                                 ' reach this point, so their values do not count.
                                 If (IsDBNull(dr(2)) = False) Then bAllandOnlyEntryValuesAreZeros = False
-                                Dim entryValue As Decimal = Fixnull(dr(2), TypeCode.Int32)  'handles bad inputs
+                                Dim entryValue As Decimal = Fixnull(dr(2), TypeCode.Double)  'handles bad inputs
                                 ' Any row outside 0 to 999.99 rejects the entire file, not just
                                 ' that row. For example, 1000 fails while 999.99 passes.
                                 If entryValue < 0 Or entryValue > 999.99 Then
                                     Throw New Exception("Invalid file.")
                                 End If
-                                newInvAudEntry.Price = Fixnull(dr(2), TypeCode.Int32) 'handles bad inputs
+                                newInvAudEntry.Price = Fixnull(dr(2), TypeCode.Double) 'handles bad inputs
                             End If
 
                             If CheckConversionErrors(dr(3), TypeCode.Int32) Then
@@ -174,8 +174,9 @@ Partial Public Class frmInvAud_Entry
                                     ' (because we have already established that there are records on the file (i.e. bNoValidUPCsFound = false)
                                     Dim aUPC As New WIC.FoodInstruments.UPC
                                     aUPC = mUPCs.GetUPCItem(newInvAudEntry.UPCCode)
-                                    'It is no need to check whether it is currently valid upc
-                                    If aUPC IsNot Nothing Then
+                                    'Only the upcs accepted by the validation pass are loaded
+                                    If aUPC IsNot Nothing AndAlso (aUPC.IsIncludeInInventoryAudit = True _
+                                    Or mListOfInitialUPC.Contains(newInvAudEntry.UPCCode) = True) Then
                                         If aUPC.DistributionItemID > 0 Then
                                             newInvAudEntry.DistributionItemID = aUPC.DistributionItemID
                                         Else
@@ -186,10 +187,19 @@ Partial Public Class frmInvAud_Entry
                                     End If
                                 Else
                                     'ByID
-                                    newInvAudEntry.DistributionItemID = CType(Fixnull(dr(0), TypeCode.Int64), Integer)
+                                    Dim currID As String = Fixnull(dr(0), TypeCode.String)
+                                    Dim fdi As New WIC.FoodInstruments.FoodDistributionItem
+                                    fdi = mFDIs.GetFoodDistributionItem(currID)
+                                    If ((fdi IsNot Nothing AndAlso fdi.IsIncludeInInventoryAudit = True) _
+                                    Or mListOfInitialID.Contains((Val(currID))) = True) _
+                                    AndAlso CheckConversionErrors(dr(0), TypeCode.Int32) Then
+                                        newInvAudEntry.DistributionItemID = CType(Fixnull(dr(0), TypeCode.Int64), Integer)
+                                    Else
+                                        Continue For
+                                    End If
                                 End If
 
-                                newInvAudEntry.Price = Fixnull(dr(2), TypeCode.Int32) 'handles bad inputs
+                                newInvAudEntry.Price = Fixnull(dr(2), TypeCode.Double) 'handles bad inputs
                                 newInvAudEntry.ShelfCnt = Fixnull(dr(3), TypeCode.Int32) 'handles bad inputs
                                 newInvAudEntry.StorageCnt = Fixnull(dr(4), TypeCode.Int32) 'handles bad inputs
                                 LoadEntryRow_TryThis(newInvAudEntry)
@@ -224,7 +234,7 @@ Partial Public Class frmInvAud_Entry
                                 'default to upc
                                 If ByUPC Then
                                     'ByUPC
-                                    newInvAudEntry.UPCCode = Fixnull(dr(0), TypeCode.Int32)
+                                    newInvAudEntry.UPCCode = Fixnull(dr(0), TypeCode.String)
                                     If (mListOfAcceptableUPC IsNot Nothing) _
                                     AndAlso (mListOfAcceptableUPC.Count > 0) _
                                     AndAlso (mListOfAcceptableUPC.Contains(newInvAudEntry.UPCCode) = True) Then
@@ -256,11 +266,11 @@ Partial Public Class frmInvAud_Entry
                                     ' The same limits as the first-audit pass apply here: price 0
                                     ' to 999.99, shelf 0 to 9999, storage 0 to 999999. Any
                                     ' violation rejects the file before the grid is changed.
-                                    Dim entryValue As Decimal = Fixnull(dr(2), TypeCode.Int32)  'handles bad inputs
+                                    Dim entryValue As Decimal = Fixnull(dr(2), TypeCode.Double)  'handles bad inputs
                                     If entryValue < 0 Or entryValue > 999.99 Then
                                         Throw New Exception("Invalid file.")
                                     End If
-                                    newInvAudEntry.Price = Fixnull(dr(2), TypeCode.Int32) 'handles bad inputs
+                                    newInvAudEntry.Price = Fixnull(dr(2), TypeCode.Double) 'handles bad inputs
                                 End If
 
                                 If CheckConversionErrors(dr(3), TypeCode.Int32) Then
@@ -329,9 +339,8 @@ Partial Public Class frmInvAud_Entry
                                     newInvAudEntry.UPCCode = Fixnull(dr(0), TypeCode.String)
                                     Dim aUPC As New WIC.FoodInstruments.UPC
                                     aUPC = mUPCs.GetUPCItem(newInvAudEntry.UPCCode)
-                                    'no need to check for valid DistributionItemID -- because we already know that 
-                                    'the upc is valid from the list that was passed in.
-                                    If aUPC IsNot Nothing Then
+                                    'only the upcs in the list that was passed in are loaded
+                                    If aUPC IsNot Nothing AndAlso mListOfAcceptableUPC.Contains(newInvAudEntry.UPCCode) Then
                                         ' A UPC with no positive DistributionItemID is skipped and
                                         ' no row is loaded for it.
                                         If aUPC.DistributionItemID > 0 Then
@@ -347,17 +356,20 @@ Partial Public Class frmInvAud_Entry
                                     'validate the listOfAcceptableIDs
                                     If (mListOfAcceptableID IsNot Nothing) _
                                     And (mListOfAcceptableID.Count > 0) _
-                                    AndAlso (mListOfAcceptableID.Contains(idEntry) = True) Then
+                                    AndAlso (mListOfAcceptableID.Contains(idEntry) = True) _
+                                    AndAlso CheckConversionErrors(dr(0), TypeCode.Int32) Then
                                         newInvAudEntry.DistributionItemID = CType(Fixnull(dr(0), TypeCode.Int64), Integer)
+                                    Else
+                                        Continue For
                                     End If
                                 End If
                                 'populate the error free entries
 
-                                newInvAudEntry.Price = Fixnull(dr(2), TypeCode.Int32) 'handles bad inputs
+                                newInvAudEntry.Price = Fixnull(dr(2), TypeCode.Double) 'handles bad inputs
                                 newInvAudEntry.ShelfCnt = Fixnull(dr(3), TypeCode.Int32) 'handles bad inputs
                                 newInvAudEntry.StorageCnt = Fixnull(dr(4), TypeCode.Int32) 'handles bad inputs
+                                LoadEntryRow_TryThis(newInvAudEntry)
                             End If
-                            LoadEntryRow_TryThis(newInvAudEntry)
                         Next
 
                     End If
