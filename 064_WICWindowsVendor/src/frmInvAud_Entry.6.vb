@@ -161,7 +161,7 @@ Partial Public Class frmInvAud_Entry
 
                                     If ((thisUPC IsNot Nothing) AndAlso thisUPC.IsIncludeInInventoryAudit) Or _
                                         mListOfInitialUPC.Contains(UPC.Substring(1, UPC.Length - 1)) Then
-                                        FoodItem = thisUPC.UpcCd
+                                        FoodItem = If(thisUPC IsNot Nothing, thisUPC.UpcCd, UPC.Substring(1, UPC.Length - 1))
                                     End If
                                 Else
                                     sDebugStr &= "2UPC = " & UPC & "<BR>"
@@ -174,8 +174,8 @@ Partial Public Class frmInvAud_Entry
                                             ' are flagged for the audit, or when the item's ID is
                                             ' in the initial list.
                                             thisFDI = mFDIs.GetFoodDistributionItem(thisUPC.DistributionItemID)
-                                            If (thisUPC.IsIncludeInInventoryAudit And (thisFDI IsNot Nothing AndAlso thisFDI.IsIncludeInInventoryAudit)) Or _
-                                                mListOfInitialID.Contains(thisFDI.DistributionItemId) Then
+                                            If (thisUPC.IsIncludeInInventoryAudit And (thisFDI IsNot Nothing AndAlso thisFDI.IsIncludeInInventoryAudit)) OrElse _
+                                                (thisFDI IsNot Nothing AndAlso mListOfInitialID.Contains(thisFDI.DistributionItemId)) Then
                                                 FoodItem = thisFDI.Description
                                             End If
                                         End If
@@ -185,8 +185,8 @@ Partial Public Class frmInvAud_Entry
                                     If thisUPC IsNot Nothing Then
                                         If thisUPC.DistributionItemID > 0 Then
                                             thisFDI = mFDIs.GetFoodDistributionItem(thisUPC.DistributionItemID)
-                                            If (thisUPC.IsIncludeInInventoryAudit And (thisFDI IsNot Nothing AndAlso thisFDI.IsIncludeInInventoryAudit)) Or _
-                                                mListOfInitialID.Contains(thisFDI.DistributionItemId) Then
+                                            If (thisUPC.IsIncludeInInventoryAudit And (thisFDI IsNot Nothing AndAlso thisFDI.IsIncludeInInventoryAudit)) OrElse _
+                                                (thisFDI IsNot Nothing AndAlso mListOfInitialID.Contains(thisFDI.DistributionItemId)) Then
                                                 FoodItem = thisFDI.Description
                                                 sDebugStr &= "2bFoodItem = " & FoodItem & "<BR>"
                                             End If
@@ -378,7 +378,7 @@ Partial Public Class frmInvAud_Entry
 
                                     If ((thisUPC IsNot Nothing) AndAlso thisUPC.IsIncludeInInventoryAudit) Or _
                                         mListOfInitialUPC.Contains(UPC.Substring(1, UPC.Length - 1)) Then
-                                        FoodItem = thisUPC.UpcCd
+                                        FoodItem = If(thisUPC IsNot Nothing, thisUPC.UpcCd, UPC.Substring(1, UPC.Length - 1))
                                     End If
                                 Else
                                     sDebugStr &= "2UPC = " & UPC & "<BR>"
@@ -388,8 +388,8 @@ Partial Public Class frmInvAud_Entry
                                     If thisUPC IsNot Nothing Then
                                         If thisUPC.DistributionItemID > 0 Then
                                             thisFDI = mFDIs.GetFoodDistributionItem(thisUPC.DistributionItemID)
-                                            If (thisUPC.IsIncludeInInventoryAudit And (thisFDI IsNot Nothing AndAlso thisFDI.IsIncludeInInventoryAudit)) Or _
-                                                mListOfInitialID.Contains(thisFDI.DistributionItemId) Then
+                                            If (thisUPC.IsIncludeInInventoryAudit And (thisFDI IsNot Nothing AndAlso thisFDI.IsIncludeInInventoryAudit)) OrElse _
+                                                (thisFDI IsNot Nothing AndAlso mListOfInitialID.Contains(thisFDI.DistributionItemId)) Then
                                                 FoodItem = thisFDI.Description
                                             End If
                                         End If
@@ -399,8 +399,8 @@ Partial Public Class frmInvAud_Entry
                                     If thisUPC IsNot Nothing Then
                                         If thisUPC.DistributionItemID > 0 Then
                                             thisFDI = mFDIs.GetFoodDistributionItem(thisUPC.DistributionItemID)
-                                            If (thisUPC.IsIncludeInInventoryAudit And (thisFDI IsNot Nothing AndAlso thisFDI.IsIncludeInInventoryAudit)) Or _
-                                                mListOfInitialID.Contains(thisFDI.DistributionItemId) Then
+                                            If (thisUPC.IsIncludeInInventoryAudit And (thisFDI IsNot Nothing AndAlso thisFDI.IsIncludeInInventoryAudit)) OrElse _
+                                                (thisFDI IsNot Nothing AndAlso mListOfInitialID.Contains(thisFDI.DistributionItemId)) Then
                                                 FoodItem = thisFDI.Description
                                                 sDebugStr &= "2bFoodItem = " & FoodItem & "<BR>"
                                             End If
@@ -436,7 +436,7 @@ Partial Public Class frmInvAud_Entry
                                         If thisUPC.DistributionItemID > 0 Then
                                             thisFDI = New FoodDistributionItem
                                             thisFDI = mFDIs.GetFoodDistributionItem(thisUPC.DistributionItemID)
-                                            If mListOfAcceptableID.Contains(thisFDI.DistributionItemId) Then
+                                            If thisFDI IsNot Nothing AndAlso mListOfAcceptableID.Contains(thisFDI.DistributionItemId) Then
                                                 FoodItem = thisFDI.Description
                                             End If
                                         End If
@@ -447,7 +447,7 @@ Partial Public Class frmInvAud_Entry
                                             Dim newFDI As New FoodDistributionItem
                                             newFDI = mFDIs.GetFoodDistributionItem(thisUPC.DistributionItemID)
 
-                                            If mListOfAcceptableID.Contains(newFDI.DistributionItemId) Then
+                                            If newFDI IsNot Nothing AndAlso mListOfAcceptableID.Contains(newFDI.DistributionItemId) Then
                                                 FoodItem = newFDI.Description
                                             End If
                                         End If
@@ -484,14 +484,14 @@ Partial Public Class frmInvAud_Entry
                                             sDebugStr &= "mdicUPCs.count = " & mdicUPCs.Count & "<BR>"
                                             Dim tempUPC = New UPC
                                             tempUPC = mUPCs.GetUPCItem(UPC)
-                                            DataRow.Cells(dgvCols.UPC_Description).Value = tempUPC.UpcDescription
+                                            If tempUPC IsNot Nothing Then DataRow.Cells(dgvCols.UPC_Description).Value = tempUPC.UpcDescription
                                         End If
                                     Else
                                         If ByUPC Then
                                             sDebugStr &= "mdicUPCs.count = " & mdicUPCs.Count & "<BR>"
                                             Dim tempUPC = New UPC
                                             tempUPC = mUPCs.GetUPCItem(UPC)
-                                            DataRow.Cells(dgvCols.UPC_Description).Value = tempUPC.UpcDescription
+                                            If tempUPC IsNot Nothing Then DataRow.Cells(dgvCols.UPC_Description).Value = tempUPC.UpcDescription
                                         End If
                                     End If
 
