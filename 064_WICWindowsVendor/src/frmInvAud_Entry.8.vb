@@ -202,6 +202,7 @@ skip:
             For iCheck As Integer = 0 To dgv.Rows.Count - 1
                 Dim oRow As DataGridViewRow = dgv.Rows(iCheck)
                 If oRow.Visible Then
+                    sError = ""
 
                     'Count from Required fields not being empty
                     Dim iNumRequiredFieldsFilled As Integer = 0
@@ -270,7 +271,7 @@ skip:
             If Not FirstAudit AndAlso uccDateOfAudit.Value IsNot DBNull.Value Then
                 Dim dDate As Date = CDate(FormatDateTime(CDate(uccDateOfAudit.Value), DateFormat.ShortDate))
                 If dDate < mInvAudit1Date.Date Then
-                    mBrokenRules.Add(Rule.LevelTypeEnum.Required, "Second visit date must be greater than or equal to the first visit date", uccDateOfAudit.Tag)
+                    mBrokenRules.Add(Rule.LevelTypeEnum.Required, "Second visit date must be greater than or equal to the first visit date", , uccDateOfAudit.Tag)
                 End If
 
             End If
@@ -590,7 +591,9 @@ skip:
 
                         AllowedLength = 10
                         NumbersAllowed = "1234567890"
+                        RemoveHandler tx.KeyPress, AddressOf tx_KeyPress
                         AddHandler tx.KeyPress, AddressOf tx_KeyPress
+                        RemoveHandler tx.TextChanged, AddressOf tx_TextChanged
                         AddHandler tx.TextChanged, AddressOf tx_TextChanged
                         ' The value at the start of the edit is kept so tx_LostFocus can tell
                         ' whether the text really changed.
@@ -607,6 +610,12 @@ skip:
                         RemoveHandler Me.dgvFIs.EditingControlShowing, AddressOf dgvFIs_EditingControlShowing
                         AddHandler Me.dgvFIs.EditingControlShowing, AddressOf dgvFIs_EditingControlShowing
                     End If
+                End If
+            Case Else
+                Dim txOther As TextBox = TryCast(e.Control, TextBox)
+                If txOther IsNot Nothing Then
+                    RemoveHandler txOther.KeyPress, AddressOf tx_KeyPress
+                    RemoveHandler txOther.TextChanged, AddressOf tx_TextChanged
                 End If
         End Select
     End Sub
