@@ -74,7 +74,7 @@ Partial Public Class frmInvAud_Entry
 
                 ' Holds the value at edit start so LostFocus and SelectedIndexChanged can tell a
                 ' real edit from just visiting the cell.
-                If Not dgv.CurrentCell.Value Is Nothing Then mCurrentCellValue = dgv.CurrentCell.Value.ToString
+                If Not dgv.CurrentCell.Value Is Nothing Then mCurrentCellValue = dgv.CurrentCell.Value.ToString Else mCurrentCellValue = String.Empty
 
                 ' The grid reuses its editing control, so removing first keeps this handler
                 ' attached only once.
