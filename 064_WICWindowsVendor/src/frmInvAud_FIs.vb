@@ -43,7 +43,11 @@ Public Class frmInvAud_FIs
                         ' Runs the same save path as the OK button, which sets mSaveClicked and
                         ' closes with OK.
                         btnSave.PerformClick()
-                        mChangesOccurred = False
+                        If mSaveClicked Then
+                            mChangesOccurred = False
+                        Else
+                            e.Cancel = True
+                        End If
                     Else
                         Me.Cursor = Cursors.Default
                     End If
@@ -201,6 +205,11 @@ Public Class frmInvAud_FIs
                 NewRow.Cells(dgvCols.Items.Name).Value = InvAudit_RedeemedFoodInst.Item(dgvCols.Items.Name)
                 NewRow.Cells(dgvCols.FDIs.Name).Value = InvAudit_RedeemedFoodInst.Item(dgvCols.FDIs.Name)
                 NewRow.Cells(dgvCols.FDTU.Name).Value = InvAudit_RedeemedFoodInst.Item(dgvCols.FDTU.Name)
+                If NewRow.Cells(dgvCols.Include.Name).Value = True Then
+                    OriginalyIncluded.Add(CStr(NewRow.Cells(dgvCols.Serial_No.Name).Value))
+                Else
+                    OriginalyExcluded.Add(CStr(NewRow.Cells(dgvCols.Serial_No.Name).Value))
+                End If
 
 
             Next
@@ -218,8 +227,10 @@ Public Class frmInvAud_FIs
         Try
             Select Case e.KeyCode
                 Case Keys.Enter
-                    Me.btnSave.Focus()
-                    btnSave_Click(Nothing, Nothing)
+                    If FormMode <> Windows.Common.FormModeTypeEnum.ReadOnly Then
+                        Me.btnSave.Focus()
+                        btnSave_Click(Nothing, Nothing)
+                    End If
                 ' Closing still goes through FormClosing, which asks about unsaved changes.
                 Case Keys.Escape
                     Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
