@@ -173,7 +173,11 @@ Public Class frmInvAud_Invoices
                         ' btnOK_Click handles its own exceptions. This Catch therefore sees only
                         ' errors from the prompt and the cursor change.
                         btnOK_Click(Nothing, Nothing)
-                        mChangesOccurred = False
+                        If mSaveClicked Then
+                            mChangesOccurred = False
+                        Else
+                            e.Cancel = True
+                        End If
                     End If
 
                 End If
@@ -342,7 +346,6 @@ Public Class frmInvAud_Invoices
 
         Catch ex As Exception
 
-            mChangesOccurred = False
             Me.HandleException(ex, Me.Text)
 
         Finally
@@ -521,7 +524,7 @@ Public Class frmInvAud_Invoices
     Private Sub dgv_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv.CellClick
 
         Try
-            If dgv.RowCount > 0 Then
+            If dgv.RowCount > 0 AndAlso dgv.SelectedRows.Count > 0 Then
                 Me.CopyFromGridToForm()
                 btnClear.Enabled = False
             End If
@@ -552,6 +555,7 @@ Public Class frmInvAud_Invoices
                 dgvr.Visible = False
                 dgvr.Cells(dgvCols.InvAuditID).Value *= -1
                 dgvr.Cells(dgvCols.Dirty).Value = True
+                mChangesOccurred = True
                 ClearForm()
             End If
 
@@ -673,6 +677,7 @@ Public Class frmInvAud_Invoices
                     .Cells(dgvCols.Comments).Tag = txtComments.Text.Trim().Replace(vbCrLf, "\n")
                 Else
                     Me.SetValue(txtComments.Text, .Cells(dgvCols.Comments).Value, bDirty)
+                    .Cells(dgvCols.Comments).Tag = Nothing
                 End If
 
                 SetValue(txtWholesaler.Text, .Cells(dgvCols.Wholesaler).Value, bDirty)
@@ -683,7 +688,7 @@ Public Class frmInvAud_Invoices
 
                         ' cboProduct.Text is the UPC code and the key into mdicUPC.
                         Dim selectedUpc As UPC = mdicUPC(cboProduct.Text)
-                        SetValue(selectedUpc.UpcCd, .Cells(dgvCols.DistributionItemID).Value, bDirty)
+                        SetValue(selectedUpc.UpcCd, .Cells(dgvCols.Product).Value, bDirty)
                         SetValue(selectedUpc.DistributionItemID, .Cells(dgvCols.DistributionItemID).Value, bDirty)
                         SetValue(lblUPCDescValue.Text, .Cells(dgvCols.UPCDescription).Value, bDirty)
 
@@ -697,8 +702,9 @@ Public Class frmInvAud_Invoices
 
 
                 SetValue(txtInvAuditId.Text, .Cells(dgvCols.InvAuditID).Value, bDirty)
-                ' Product is written directly, not through SetValue, so a change in product marks
-                ' the row dirty only through the DistributionItemID cell above. In UPC mode
+                ' Product is also written directly here. In UPC mode it is compared above; in the
+                ' other mode a change in product marks the row dirty only through the
+                ' DistributionItemID cell above. In UPC mode
                 ' SaveGridtoClass takes the UPC code from this cell.
                 .Cells(dgvCols.Product).Value = cboProduct.Text
                 SetValue(uceUnitPrice.Value, .Cells(dgvCols.UnitPrice).Value, bDirty)
@@ -1102,9 +1108,9 @@ Public Class frmInvAud_Invoices
                         Continue For
                     Else
                         item = CType(dgvr.Cells(dgvCols.ThisClass).Value, InvAuditInvoice)
-                        ' The loaded object still holds the positive ID; only the grid cell was
-                        ' negated, so it is negated again here.
-                        item.InvAuditID = -item.InvAuditID
+                        ' The loaded object may still hold the positive ID; only the grid cell was
+                        ' negated, so the ID is made negative here.
+                        item.InvAuditID = -Abs(item.InvAuditID)
                     End If
                 Else
 
@@ -1266,12 +1272,13 @@ Public Class frmInvAud_Invoices
             Dim result As DialogResult = MsgBox(msg, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Me.Text)
 
             If result = System.Windows.Forms.DialogResult.Yes Then
-                Dim dgvr As DataGridViewRow = dgv.SelectedRows.Item(0)
+                Dim dgvr As DataGridViewRow = e.Row
                 dgvr.Visible = False
                 dgvr.Cells(dgvCols.InvAuditID).Value *= -1
                 dgvr.Cells(dgvCols.Dirty).Value = True
                 mChangesOccurred = True
                 ClearForm()
+                e.Cancel = True
             Else
                 ' Answering No keeps the row.
                 e.Cancel = True
