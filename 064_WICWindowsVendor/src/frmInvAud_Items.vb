@@ -119,6 +119,8 @@ Public Class frmInvAud_Items
                     If MsgBox("Do you want to save your changes?", MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.Yes Then
                         Cursor = Cursors.WaitCursor
                         btnSave.PerformClick()
+                        ' A failed save clears mSaveClicked; the form then stays open.
+                        If Not mSaveClicked Then e.Cancel = True
                         mChangesOccurred = False
                     Else
                         Cursor = Cursors.Default
@@ -272,6 +274,8 @@ Public Class frmInvAud_Items
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             Cursor = Cursors.WaitCursor
+            ' Commits a pending checkbox edit so its value is compared and saved.
+            dgv.EndEdit(DataGridViewDataErrorContexts.Commit)
             ' Set before saving so the FormClosing raised by Close() below does not ask again
             ' whether to save.
             mSaveClicked = True
