@@ -312,9 +312,9 @@ Public Class frmManageRetailItems
                             'Do nothing
                         End Try
                     Case colDescription.Name
-                        ' A description over 60 characters is cut to its first 59.
+                        ' A description over 60 characters is cut to its first 60.
                         If cell.Value.ToString().Length > 60 Then
-                            cell.Value = cell.Value.ToString().Substring(0, 59)
+                            cell.Value = cell.Value.ToString().Substring(0, 60)
                         End If
                         mHasChanges = True
                     Case colDistributionItem.Name
