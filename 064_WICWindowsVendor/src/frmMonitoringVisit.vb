@@ -341,7 +341,7 @@ Public Class frmMonitoringVisit
 
             If Not IsDBNull(Me.uccDateOfVisit.Value) Then
                 ' Today has no time part, so any time on the current date passes.
-                If Me.uccDateOfVisit.Value > Today Then
+                If CDate(Me.uccDateOfVisit.Value).Date > Today Then
                     AddRuleForEditing(WIC.Common.ResourceManager.EditErrorMessagesTypeEnum.DateCantBeInTheFuture, Me.uccDateOfVisit.Tag)
                 End If
             End If
@@ -629,7 +629,7 @@ Public Class frmMonitoringVisit
             Else
                 Dim V As WIC.Vendor.ViolationType = mViolationTypes.GetItemByID(CType(r.Cells("ViolationTypeID").Value, String))
                 If V Is Nothing Then
-                    r.Cells("ViolationTypeID").Value = 0
+                    r.Cells("SanctionPoints").Value = 0S
                 Else
                     r.Cells("SanctionPoints").Value = CShort(V.SanctionPoints)
                 End If
@@ -654,7 +654,7 @@ Public Class frmMonitoringVisit
         End Try
         btnPrint.Visible = False
         btnClose.Visible = False
-        cboHighRiskReasons.Enabled = False
+        cboHighRiskReasons.Enabled = Me.chkAssignHighRisk.Checked
         CheckForScheduledMonitoringVisit()
     End Sub
 
