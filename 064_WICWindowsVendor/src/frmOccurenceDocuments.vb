@@ -79,8 +79,8 @@ Public Class frmOccurenceDocuments
         Try
 
             If sender Is ctlDocumentScanning.btnDeleteDocuments Then
-                ' In View mode each mirrored button stays disabled, whatever state the control
-                ' gives it. This includes View Document.
+                ' In View mode each mirrored button except View Document stays disabled, whatever
+                ' state the control gives it. View Document always follows the control.
                 If FormMode <> WIC.Windows.Common.FormModeTypeEnum.View Then
                     btnDeleteDocuments.Enabled = ctlDocumentScanning.btnDeleteDocuments.Enabled
                 Else
@@ -109,11 +109,7 @@ Public Class frmOccurenceDocuments
                 End If
 
             ElseIf sender Is ctlDocumentScanning.btnViewDocument Then
-                If FormMode <> WIC.Windows.Common.FormModeTypeEnum.View Then
-                    btnViewDocument.Enabled = ctlDocumentScanning.btnViewDocument.Enabled
-                Else
-                    btnViewDocument.Enabled = False
-                End If
+                btnViewDocument.Enabled = ctlDocumentScanning.btnViewDocument.Enabled
 
             End If
         Catch ex As Exception
