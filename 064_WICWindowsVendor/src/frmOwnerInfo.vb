@@ -510,9 +510,9 @@ Public Class frmOwnerInfo
                     End If
                 End If
 
-                ' Addresses fail as empty only when no row has a nonzero AddressCrossRefID and no
+                ' Addresses fail as empty only when no row has a positive AddressCrossRefID and no
                 ' address change is pending.
-                If mWorkingAddresses.Select("AddressCrossRefID <> 0").Length = 0 AndAlso _
+                If mWorkingAddresses.Select("AddressCrossRefID > 0").Length = 0 AndAlso _
                     IsNothing(mWorkingAddresses.GetChanges) Then
                     rule.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Abort, ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.FieldCannotBeEmpty).Replace("{Control Label}", "Addresses"), "", dgvAddresses.Tag)
                 End If
@@ -630,7 +630,7 @@ Public Class frmOwnerInfo
                 For Each addr As dsAddressesAndContacts.AddressesRow In mWorkingAddresses.GetChanges.Rows
                     ' Rows that carry no key are attached to the contact just saved, under table
                     ' name ContactXR.
-                    If addr.TableKey = "" Then
+                    If addr.TableKey = "" OrElse addr.TableKey = "0" Then
                         addr.TableKey = mContactCrossRefID
                         addr.TableName = "ContactXR"
                     End If
@@ -749,6 +749,8 @@ Public Class frmOwnerInfo
                 End If
             End If
 
+            Dim oldValues As Object() = AddrRow.ItemArray
+            Dim oldState As DataRowState = AddrRow.RowState
             ClearHalo()
             If frmAddress.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
 
@@ -801,20 +803,14 @@ Public Class frmOwnerInfo
                     End If
                 Next
 
-                mWorkingAddresses.AcceptChanges()
             Else
-                ' On Cancel, only the first row with the edited AddressID is rolled back. Its
-                ' hyphen is re-inserted without marking the row changed.
-                For Each addr As WIC.Utilities.dsAddressesAndContacts.AddressesRow In mWorkingAddresses.Rows
-                    If addr.AddressID = frmAddress.CtlAddressManager1.Address.AddressID Then
-                        addr.RejectChanges()
-                        If addr.ZIPCode.Length > 0 AndAlso Not addr.ZIPCode.Contains("-") Then
-                            addr.ZIPCode = addr.ZIPCode.Insert(5, "-")
-                            addr.AcceptChanges()
-                        End If
-                        Exit For
-                    End If
-                Next
+                ' On Cancel, the edited row gets back its values from before the dialog, with its
+                ' hyphen, and keeps any change confirmed earlier pending.
+                AddrRow.ItemArray = oldValues
+                If AddrRow.ZIPCode.Length > 0 AndAlso Not AddrRow.ZIPCode.Contains("-") Then
+                    AddrRow.ZIPCode = AddrRow.ZIPCode.Insert(5, "-")
+                End If
+                If oldState = DataRowState.Unchanged Then AddrRow.AcceptChanges()
             End If
         End If
     End Sub

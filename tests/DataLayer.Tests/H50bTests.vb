@@ -142,6 +142,10 @@ Public Class H50bTests
         owner.FirstName = "Paul" : owner.LastName = "Pharma" : owner.Telephone = "5555550213" : owner.EmailAddress1 = "paul@example.org"
         owner("WICStores") = DBNull.Value : owner("NonWICStores") = DBNull.Value
         ds.Contacts.AddContactsRow(owner)
+        Dim home = ds.Addresses.NewAddressesRow()
+        home.AddressID = 3 : home.AddressCrossRefID = 7 : home.TableName = "ContactXR" : home.TableKey = "3" : home.AddressType = "Phys"
+        home.Address1 = "3 State Street" : home.City = "Capital City" : home.StateCd = "ZZ" : home.ZIPCode = "990010000"
+        ds.Addresses.AddAddressesRow(home)
         ds.AcceptChanges()
         Dim shown As New List(Of String)
         Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
