@@ -48,7 +48,7 @@ Public Class frmPeerGroupAssessmentImport
                 Dim importdt As New DataTable
                 importdt.Columns.Add("VendorID")
                 importdt.Columns.Add("PeerGroup")
-                Dim Parser As FileIO.TextFieldParser = New FileIO.TextFieldParser(Me.txtFileName.Text)
+                Using Parser As FileIO.TextFieldParser = New FileIO.TextFieldParser(Me.txtFileName.Text)
                 Dim CurrentRow As String()
                 Parser.TextFieldType = FileIO.FieldType.Delimited
                 Parser.SetDelimiters(",")
@@ -63,6 +63,7 @@ Public Class frmPeerGroupAssessmentImport
                         End If
                     End If
                 End While
+                End Using
 
                 importds.Tables.Add(importdt)
                 importds.AcceptChanges()
