@@ -544,13 +544,13 @@ Public Class frmPeerGroupAssessmentOptions
                     'Default to no if no value is checked on the yes/no categories.
                     If chk.Name = Me.chkScanners.Name Then
                         If Not CType(mCategoryControls(ctr)(2).Controls(0), RadioButton).Checked And Not CType(mCategoryControls(ctr)(2).Controls(1), RadioButton).Checked Then
-                            CType(mCategoryControls(ctr)(2).Controls(1), RadioButton).Checked = True
+                            CType(mCategoryControls(ctr)(2).Controls(0), RadioButton).Checked = True
                         End If
                     End If
 
                     If chk.Name = Me.chkAbove50Percent.Name Then
                         If Not CType(mCategoryControls(ctr)(2).Controls(0), RadioButton).Checked And Not CType(mCategoryControls(ctr)(2).Controls(1), RadioButton).Checked Then
-                            CType(mCategoryControls(ctr)(2).Controls(1), RadioButton).Checked = True
+                            CType(mCategoryControls(ctr)(2).Controls(0), RadioButton).Checked = True
                         End If
                     End If
                 Else
