@@ -332,14 +332,16 @@ Public Class frmProbation
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so Enter typed in any control reaches here and runs the OK path.
+    ''' KeyPreview is on, so Enter typed in any control reaches here and runs the OK path when OK is shown.
     ''' </summary>
     Private Sub frmProbation_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Select Case Asc(e.KeyChar)
             ' Asc returns an Integer, and VB converts the string constant to 13 for the
             ' comparison.
             Case EnterKey
-                btnOK_Click(sender, e)
+                If btnOk.Visible Then
+                    btnOK_Click(sender, e)
+                End If
         End Select
     End Sub
 
