@@ -92,6 +92,7 @@ Public Class frmReassignment
 
         ' Assign the Icon to this form
         Initialize(ClonedIcon, Occurence)
+        If ClonedIcon IsNot Nothing Then ClonedIcon.Dispose()
     End Sub
 
 #End Region
@@ -635,7 +636,7 @@ Public Class frmReassignment
                 ' Picks the first contract-period item whose text appears in the selected
                 ' top-level node's text. If none matches, the current selection in the combo box
                 ' is kept.
-                For i As Integer = 0 To (tvReassign.Nodes.Count) - 1
+                For i As Integer = 0 To (cboContractDateRange.Items.Count) - 1
                     If TopLevelNode.Text.Contains(CType(cboContractDateRange.Items.Item(i), String)) Then
                         SelectIndex = i
                         Exit For
