@@ -60,7 +60,7 @@ Public Class frmReinstate
 
             ' Close is shown only in view-only mode, where Cancel is hidden, so Escape is rebound
             ' to Close.
-            If Me.btnClose.Enabled And Me.btnClose.Visible Then
+            If Me.btnClose.Enabled And Me.IsViewOnly Then
                 Me.CancelButton = Me.btnClose
             End If
 
@@ -107,7 +107,7 @@ Public Class frmReinstate
     Private Sub frmReinstate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview lets the form see Enter from any control, and the string constant "13" is
         ' converted for the comparison with the character code.
-        If Asc(e.KeyChar) = EnterKey Then
+        If Asc(e.KeyChar) = EnterKey AndAlso Not Me.IsViewOnly Then
             btnOK_Click(sender, e)
         End If
     End Sub
