@@ -137,7 +137,7 @@ Public Class frmSanction
                 ' The control's Tag goes with each rule to identify the control it concerns.
                 mBrokenRules.Add(Rule.LevelTypeEnum.Broken, resourceManager.GetString(10032).Replace("{Control Label}", lblSanctionCategory.Text), "", CStr(cboSanctionCategory.Tag))
             End If
-            If Me.uccDateSanctionOccurred.Text Is String.Empty Then
+            If Me.uccDateSanctionOccurred.Text = String.Empty Then
                 mBrokenRules.Add(Rule.LevelTypeEnum.Broken, resourceManager.GetString(10032).Replace("{Control Label}", lblDateSanctionOccurred.Text), "", CStr(uccDateSanctionOccurred.Tag))
             End If
             If Me.cboSanctionType.SelectedIndex = -1 Then
@@ -307,7 +307,7 @@ Public Class frmSanction
     End Sub
     Private Sub frmSanction_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         'ENTER key was keypressed
-        If Asc(e.KeyChar) = CDbl(EnterKey) Then
+        If Asc(e.KeyChar) = CDbl(EnterKey) AndAlso Not IsViewOnly Then
             btnOK_Click(sender, e)
         End If
     End Sub
