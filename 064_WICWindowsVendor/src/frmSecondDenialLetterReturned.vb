@@ -45,6 +45,8 @@ Public Class frmSecondDenialLetterReturned
 
             reasonreturned = WIC.LocalCache.Dictionary.GetList(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.DenialReason, False, False)
 
+            reasonreturned.Sort("Description", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
+
             With cboReasonReturned
                 .DataSource = reasonreturned
                 .ValueMember = "ExternalID"
@@ -52,8 +54,6 @@ Public Class frmSecondDenialLetterReturned
                 ' Starting with no selection makes Verify require the user to pick a reason.
                 .SelectedIndex = -1
             End With
-
-            reasonreturned.Sort("Description", DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
 
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
@@ -225,9 +225,10 @@ Public Class frmSecondDenialLetterReturned
         End Try
     End Sub
     Private Sub frmSecondDenialLetterReturned_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' KeyPreview is on, so Enter pressed anywhere on the form runs the OK handler. EnterKey is
-        ' the string "13", which VB converts to a number to compare with the key code.
-        If Asc(e.KeyChar) = EnterKey Then
+        ' KeyPreview is on, so Enter pressed anywhere on the form runs the OK handler while OK is
+        ' shown. EnterKey is the string "13", which VB converts to a number to compare with the
+        ' key code.
+        If Asc(e.KeyChar) = EnterKey AndAlso btnOK.Visible Then
             btnOK_Click(sender, e)
         End If
     End Sub
