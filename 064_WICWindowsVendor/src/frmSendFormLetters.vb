@@ -1434,7 +1434,7 @@ Public Class frmSendFormLetters
 
             HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & HelpIntegration.GetHelpPath(HelpIntegration.MainExecutableEnum.WIC_System, HelpIntegration.MainExecutableModeEnum.Normal)
             HelpProvider1.SetHelpNavigator(Me, HelpNavigator.TopicId)
-            HelpProvider1.SetHelpKeyword(Me, "22100")
+            HelpProvider1.SetHelpKeyword(Me, Me.HelpTopicID)
 
             Me.Initialize()
         Catch ex As Exception
@@ -2003,6 +2003,7 @@ Public Class frmSendFormLetters
             RaiseBusinessException(Rule.LevelTypeEnum.ClientSide, ResourceManager.GetString(5110, New String() {"add", Dictionary.GetListItemDescription(Dictionary.DictionaryCategoryEnum.FormLetterTypes, CStr(Dictionary.FormLetterTypesEnum.RegularFormLetter), False), CStr(True)}), "", "")
         End If
 
+        Return True
     End Function
 
     ''' <summary>Load Recovery Options</summary>
