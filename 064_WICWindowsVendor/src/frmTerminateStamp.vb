@@ -64,7 +64,7 @@ Public Class frmTerminateStamp
                 cboStampNumber.Items.Add(TerminateStamp.StampNumber)
                 cboStampNumber.SelectedIndex = 0
 
-                cboStampNumber.Enabled = True
+                cboStampNumber.Enabled = False
                 uccBankTerminationDate.ReadOnly = True
                 uccDateOfTermination.ReadOnly = True
 
@@ -283,7 +283,7 @@ Public Class frmTerminateStamp
     ''' controls.
     ''' </summary>
     Private Sub frmTerminateStamp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If Asc(e.KeyChar) = EnterKey Then
+        If Asc(e.KeyChar) = EnterKey AndAlso btnOK.Visible Then
             btnOK_Click(sender, e)
         End If
     End Sub
