@@ -278,6 +278,8 @@ Public Class frmTermination
             End If
         Catch ex As Exception
             HandleException(ex, CStr(Me.Text))
+        Finally
+            sendLetterFrm.Dispose()
         End Try
     End Sub
     Private Sub frmTermination_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
