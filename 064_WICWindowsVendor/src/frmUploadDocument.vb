@@ -141,7 +141,7 @@ Partial Public Class frmUploadDocument
                 Dim sMsg As String = ResourceManager.GetString(ResourceMessageEnum.DocumentTypeInvalid, Nothing)
 
                 oRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Information, sMsg, "", CStr(Me.txtPath.Tag))
-            ElseIf (Not String.IsNullOrEmpty(Me.FileFilter)) AndAlso (Not Me.FileFilter.ToUpper.Contains(IO.Path.GetExtension(Me.txtPath.Text.ToUpper))) Then
+            ElseIf (Not String.IsNullOrEmpty(Me.FileFilter)) AndAlso (Not FilterAllowsExtension(IO.Path.GetExtension(Me.txtPath.Text))) Then
                 Dim sMsg As String = ResourceManager.GetString(ResourceMessageEnum.DocumentTypeNotMatch, IO.Path.GetExtension(Me.txtPath.Text))
 
                 oRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Information, sMsg, "", CStr(Me.txtPath.Tag))
@@ -193,6 +193,15 @@ Partial Public Class frmUploadDocument
         End Try
 
     End Sub
+
+    Private Function FilterAllowsExtension(ByVal Extension As String) As Boolean
+        For Each sPart As String In Me.FileFilter.Split("|"c, ";"c, ","c)
+            If sPart.Trim.EndsWith(Extension, StringComparison.OrdinalIgnoreCase) Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
 
     Private Sub frmUploadDocument_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
