@@ -34,6 +34,7 @@ Public Class frmVendorClaim
         Me.Cursor = Cursors.WaitCursor
 
         ' clear the broken rules and previous halos
+        If BrokenRules Is Nothing Then BrokenRules = New DRALENIA.BPDS.Rules
         BrokenRules.Clear()
         ClearHalo()
 
