@@ -136,6 +136,7 @@ Public Class frmViolation
             LoadViolationTypes()
             ' for #9824
             mUserCanChangeSanctionPoints = ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.ReadWrite, FeatureTypeEnum.UpdateSanctionPointsAnyTime)
+            txtNumberOfPoints.ReadOnly = Not mUserCanChangeSanctionPoints
         End If
     End Sub
 
@@ -322,7 +323,7 @@ Public Class frmViolation
             objViolation.OccurredDate = uccDateOccurred.Text
             objViolation.IdentifiedDate = uccDateIdentified.Text
             ' The mask "99" allows at most two digits, so the points fall between 0 and 99.
-            objViolation.SanctionPoints = IIf(txtNumberOfPoints.Text.Trim.Length = 0, 0, Integer.Parse(txtNumberOfPoints.Text))
+            objViolation.SanctionPoints = If(txtNumberOfPoints.Text.Trim.Length = 0, 0, Integer.Parse(txtNumberOfPoints.Text))
             objViolation.UserId = cboStaffMember.SelectedValue
             objViolation.VendorId = MyBase.mOccurence.VendorId
             objViolation.CreateUserId = ApplicationManager.CurrentStaffMember.Identity.Name
