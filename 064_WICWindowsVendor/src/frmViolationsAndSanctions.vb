@@ -478,15 +478,17 @@ Public Class frmViolationsandSanctions
                 filters.Add(New DRALENIA.BPDS.DataAccess.Filter("CurrentStatus", DRALENIA.BPDS.DataAccess.OperatorType.Equals, statusText), DRALENIA.BPDS.DataAccess.ComparerType.And)
                 enrolledVendors = mAllVendors.Search(filters)
                 filters = Nothing
-                ' If the filter matches no vendors, mVendors keeps the list it held before.
-                If enrolledVendors IsNot Nothing And enrolledVendors.Count > 0 Then
+                ' If the filter matches no vendors, mVendors becomes an empty list.
+                If enrolledVendors IsNot Nothing Then
                     mVendors = enrolledVendors
+                Else
+                    mVendors = New WIC.Vendor.VendorComboItemsWithStatus
                 End If
             Else
                 mVendors = mAllVendors
             End If
 
-            If mVendors.Count > 0 Then
+            If mVendors IsNot Nothing Then
                 With Me.lstCriterion
                     ' A new BindingContext gives the list its own currency manager. Its position
                     ' is then not tied to any other binding of the same cached collection.
@@ -763,6 +765,8 @@ Public Class frmViolationsandSanctions
 
         Try
             mSelectedCriterions = New Hashtable
+            mCriterionValues = String.Empty
+            mCriterionItems = String.Empty
             Dim nIndex As Short
             Dim item As Object
             For Each item In Me.lstCriterion.SelectedItems
@@ -793,10 +797,11 @@ Public Class frmViolationsandSanctions
                         criterionDescription = CType(item, String)
                         Dim zip = CType(item, String)
 
-                        ' This reverses FormatZip for 5-digit entries only. For example, "12345"
-                        ' becomes "123450000", while a 9-digit entry keeps its "12345-6789" form.
+                        ' This reverses FormatZip. For example, "12345" becomes "123450000", and
+                        ' "12345-6789" becomes "123456789".
                         ' The result is both the value sent to the service and the hashtable key
                         ' that PluginCriterianNames matches against.
+                        zip = zip.Replace("-", "")
                         If Len(zip) = 5 Then
                             zip = zip.PadRight(9, "0"c)
                         End If
@@ -1369,11 +1374,11 @@ Public Class frmViolationsandSanctions
 
 
             For Each drNew As DataRow In dt.Rows
-                ' The filter matches on Type alone, so each Type and Class pair gets the count of
-                ' every row with that Type, whatever its Class. Example: rows (A,101), (A,101) and
+                ' The filter matches on Type and Class, so each Type and Class pair gets the count
+                ' of its own rows. Example: rows (A,101), (A,101) and
                 ' (B,102) give 101/A = 2 and 102/B = 1. Count(Class) skips rows whose Class is
                 ' null.
-                drNew("Count") = ds.Compute("Count(" & MergeColumn1 & ")", MergeColumn2 & " = '" & drNew(MergeColumn2) & "'")
+                drNew("Count") = ds.Compute("Count(" & MergeColumn1 & ")", MergeColumn2 & " = '" & drNew(MergeColumn2) & "' AND " & MergeColumn1 & " = '" & drNew(MergeColumn1) & "'")
             Next
 
             For Each r As DataRow In dt.Rows
