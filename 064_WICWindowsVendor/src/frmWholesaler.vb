@@ -28,7 +28,7 @@ Public Class frmWholesaler
     Private mProgramMode As FormModeTypeEnum = Nothing
     Private mBrokenRules As New DRALENIA.BPDS.Rules
     ''' <summary>
-    ''' These flags are only set to True, in btnOK_Click, and are then passed to SaveWholesaler.
+    ''' These flags are set from the list selection in btnOK_Click, and are then passed to SaveWholesaler.
     ''' </summary>
     Private mGrocery As Boolean = False
     Private mGroceryWasSelected As Boolean = False
@@ -244,7 +244,7 @@ Public Class frmWholesaler
 
 
         Try
-            If txtName.Text = String.Empty Then
+            If txtName.Text.Trim() = String.Empty Then
                 rules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Error, rm.GetString(10032).Replace("{Control Label}", lblName.Text), "", "Name")
             End If
             If txtAddress1.Text.Trim() = String.Empty Then
@@ -491,21 +491,13 @@ Public Class frmWholesaler
 
             ' Same index mapping as InitializeInterface: enum value minus one gives the list
             ' position.
-            If Me.lbWholesalerTypes.GetSelected(WholesalerTypeEnum.Grocery - 1) Then
-                mGrocery = True
-            End If
+            mGrocery = Me.lbWholesalerTypes.GetSelected(WholesalerTypeEnum.Grocery - 1)
 
-            If Me.lbWholesalerTypes.GetSelected(WholesalerTypeEnum.Pharmacy - 1) Then
-                mPharmacy = True
-            End If
+            mPharmacy = Me.lbWholesalerTypes.GetSelected(WholesalerTypeEnum.Pharmacy - 1)
 
-            If Me.lbWholesalerTypes.GetSelected(WholesalerTypeEnum.Formula - 1) Then
-                mFormula = True
-            End If
+            mFormula = Me.lbWholesalerTypes.GetSelected(WholesalerTypeEnum.Formula - 1)
 
-            If Me.lbWholesalerTypes.GetSelected(WholesalerTypeEnum.Milk - 1) Then
-                mMilk = True
-            End If
+            mMilk = Me.lbWholesalerTypes.GetSelected(WholesalerTypeEnum.Milk - 1)
 
             myTranslator.toXML(mWholesaler, myWholesalerXML)
 
