@@ -36,8 +36,11 @@ Public Class frmClinicsEligibleForMIMETO
             ' is built.
             mIgnoretvChkBoxCheckEvents = True
 
-            LoadAgenciesAndClinicList(Me.tvAgenciesAndClinics, "IsDownloadable")
-            mIgnoretvChkBoxCheckEvents = False
+            Try
+                LoadAgenciesAndClinicList(Me.tvAgenciesAndClinics, "IsDownloadable")
+            Finally
+                mIgnoretvChkBoxCheckEvents = False
+            End Try
 
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
