@@ -300,16 +300,17 @@ Public Class frmConfigureMIMETOClinics
             ' so that editor works against stored assignments.
             SaveData()
 
-            Dim fConfigureMIMETOConfigGroups As New frmSetConfigurationGroups
-            fConfigureMIMETOConfigGroups.Icon = Me.Icon.Clone
-            fConfigureMIMETOConfigGroups.ShowDialog()
+            Using fConfigureMIMETOConfigGroups As New frmSetConfigurationGroups
+                fConfigureMIMETOConfigGroups.Icon = Me.Icon.Clone
+                fConfigureMIMETOConfigGroups.ShowDialog()
 
-            ' The dropdown is reloaded only if the group editor changed data after the last
-            ' dropdown load.
-            If fConfigureMIMETOConfigGroups.ClinicDownloadSettingsDataLastModifiedDate > Me.mblMIMETO_DownloadSettingsDropdownItemsLastLoadDate Then
-                Me.LoadMIMETO_DownloadSettingsDropdownItems()
-                Me.dgvMIMETOClinics.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
-            End If
+                ' The dropdown is reloaded only if the group editor changed data after the last
+                ' dropdown load.
+                If fConfigureMIMETOConfigGroups.ClinicDownloadSettingsDataLastModifiedDate > Me.mblMIMETO_DownloadSettingsDropdownItemsLastLoadDate Then
+                    Me.LoadMIMETO_DownloadSettingsDropdownItems()
+                    Me.dgvMIMETOClinics.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
+                End If
+            End Using
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
