@@ -38,7 +38,7 @@ Public Class frmMIMETOReportCriteria2
     ''' </summary>
     Public Function GetToDateTimeFromControlFORSQL() As DateTime
         If IsDBNull(uccTo.Value) Then
-            Return CDate("12/31/2199").AddDays(1).AddTicks(-1)
+            Return New DateTime(2199, 12, 31).AddDays(1).AddTicks(-1)
         Else
             ' ToShortDateString and CDate drop any time part before the day is added, and both use
             ' the current culture.
