@@ -867,8 +867,6 @@ Public Class frmMain
 
 			If oRemoteMachineForm.ShowDialog() = DialogResult.OK Then
 
-				oRemoteMachineForm.Dispose()
-
 				' The grid is rebound only after an edit that changed data. A read-only view
 				' leaves the list as fetched.
 				If ScreenModeToAdmin = FormModeTypeEnum.Edit Then
@@ -878,6 +876,7 @@ Public Class frmMain
 					End If
 				End If
 			End If
+			oRemoteMachineForm.Dispose()
 		Else
 			Dim strMsg As String
 			strMsg = ResourceManager.GetString(ResourceManager.ERROR_MISSING_PERMISSION_TO_, "view", "Remote Machine")
@@ -1281,12 +1280,15 @@ Public Class frmMain
 						Case ulbMIMETOAdminItems.ClinicsEligibleForMIMETO
 							Dim frmClinicsEligibleForMIMETODialog As New frmClinicsEligibleForMIMETO
 							frmClinicsEligibleForMIMETODialog.ShowDialog()
+							frmClinicsEligibleForMIMETODialog.Dispose()
 						Case ulbMIMETOAdminItems.ConfigureMIMETOClinics
 							Dim frmConfigureMIMETOClinicsDialog As New frmConfigureMIMETOClinics
 							frmConfigureMIMETOClinicsDialog.ShowDialog()
+							frmConfigureMIMETOClinicsDialog.Dispose()
 						Case ulbMIMETOAdminItems.ClinicToDownload
 							Dim frmClinicToDownloadDialog As New frmClinicToDownload
 							frmClinicToDownloadDialog.ShowDialog()
+							frmClinicToDownloadDialog.Dispose()
 						Case ulbMIMETOAdminItems.RemoteMachines
 
 							' The print item is hidden for Remote Machines because the detail
@@ -1836,6 +1838,7 @@ Public Class frmMain
 
 			Dim AboutDialog As New WIC.Windows.Common.frmAbout
 			AboutDialog.ShowDialog()
+			AboutDialog.Dispose()
 			AboutDialog = Nothing
 
 		Catch err As Exception
@@ -1978,6 +1981,8 @@ Public Class frmMain
 		oDialog.Icon = CType(Me.Icon.Clone(), System.Drawing.Icon)
 
 		oDialog.ShowDialog()
+		oDialog.Icon.Dispose()
+		oDialog.Dispose()
 	End Sub
 
 	Private Sub miMIMETOPrintGridRowSelected_Click(sender As Object, e As System.EventArgs) Handles miMIMETOPrintGridRowSelected.Click
@@ -2088,6 +2093,7 @@ Public Class frmMain
 		Finally
 			' Setting a WithEvents field to Nothing detaches its handler, so each report run
 			' starts with a new dialog.
+			mMIMETODetailRptDlg.Dispose()
 			mMIMETODetailRptDlg = Nothing
 		End Try
 
