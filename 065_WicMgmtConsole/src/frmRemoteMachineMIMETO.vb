@@ -363,6 +363,9 @@ Partial Public Class frmRemoteMachineMIMETO
         f.SelectedMIMETOMachine = txtMachineID.Text
         ' Only OK from the confirmation form goes on; any other result does nothing.
         Dim eReturnResult As DialogResult = f.ShowDialog()
+        Dim oIcon As Icon = f.Icon
+        f.Dispose()
+        oIcon.Dispose()
         Select Case eReturnResult
             Case Windows.Forms.DialogResult.OK
                 Try
