@@ -344,19 +344,11 @@ Public Class frmRoleProfile
 
             ' Sort collection in the order of Feature Group Description followed by Description.
             If mFeaturePermissionListItems.Count > 0 Then
-                ' The sorted result is assigned back and bound. Row i of the grid is item i of
-                ' this collection, which btnOK_Click relies on when reading cells by index.
-                mFeaturePermissionListItems = mFeaturePermissionListItems.SortByGroupAndName()
                 Me.dgPermissions.Refresh()
 
                 DictionaryListItemsCol = New DictionaryListItems
                 DictionaryListItemsCol = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.FeatureGroupType, False, False)
 
-                ' A fresh BindingContext gives the grid its own currency manager for the newly
-                ' bound list.
-                Me.dgPermissions.BindingContext = New BindingContext
-                Me.dgPermissions.DataSource = mFeaturePermissionListItems
-                Me.dgPermissions.Refresh()
                 Dim i As Integer
                 Dim DictionaryListItem As DictionaryListItem
                 For i = 0 To mFeaturePermissionListItems.Count - 1
@@ -372,6 +364,16 @@ Public Class frmRoleProfile
                     Next
 
                 Next
+
+                ' The sorted result is assigned back and bound. Row i of the grid is item i of
+                ' this collection, which btnOK_Click relies on when reading cells by index.
+                mFeaturePermissionListItems = mFeaturePermissionListItems.SortByGroupAndName()
+
+                ' A fresh BindingContext gives the grid its own currency manager for the newly
+                ' bound list.
+                Me.dgPermissions.BindingContext = New BindingContext
+                Me.dgPermissions.DataSource = mFeaturePermissionListItems
+                Me.dgPermissions.Refresh()
 
             End If
 
