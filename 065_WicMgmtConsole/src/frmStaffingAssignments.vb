@@ -459,6 +459,7 @@ Public Class frmStaffingAssignments
         Catch ex As Exception
             HandleException(ex, Me.Text)
         Finally
+            frmRoles.Dispose()
             Me.Cursor = Cursors.Default
         End Try
 
