@@ -573,7 +573,7 @@ Public Class frmUserProfile
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
             Me.mSecuritySettings = WIC.ServiceAgents.Instance.SecurityServicesAgent.GetSecuritySettings()
-            If Not Me.mSecuritySettings Is Nothing And Me.mSecuritySettings.Count > 0 Then
+            If Not Me.mSecuritySettings Is Nothing AndAlso Me.mSecuritySettings.Count > 0 Then
                 Me.mSecuritySetting = Me.mSecuritySettings(0)
             Else
                 Me.mSecuritySetting = Nothing
@@ -1009,9 +1009,11 @@ Public Class frmUserProfile
 
                     Me.SaveUserProfile()
 
-                    MessageBox.Show("The password was set to " & Me.mUnencryptedPassword & _
-                                " for " & Me.mUserProfile.UserId & ".", _
-                            "Reset Password", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    If Not Me.mUserExist Then
+                        MessageBox.Show("The password was set to " & Me.mUnencryptedPassword & _
+                                    " for " & Me.mUserProfile.UserId & ".", _
+                                "Reset Password", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
                 End If
             Else
                 '(Current user) is not authorized to (reset) (password).
