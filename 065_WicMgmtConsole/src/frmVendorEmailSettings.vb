@@ -215,6 +215,9 @@ Public Class frmVendorEmailSettings
             If mMode = FormModeTypeEnum.Edit Then
                 SetObjectValuesToControls()
                 txtSMTPAddress.Focus()
+            ElseIf mMode = FormModeTypeEnum.View Then
+                SetObjectValuesToControls()
+                LockControls()
             End If
 
             ' The designer leaves Pattern as Nothing, so the e-mail pattern is set here in every
