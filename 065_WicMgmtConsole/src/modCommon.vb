@@ -96,6 +96,7 @@ Module modCommon
 
             fTestWindow.Location = New Point(frmOwner.Location.X + frmOwner.Width, frmOwner.Location.Y)
 
+            RemoveHandler lb.DoubleClick, AddressOf Me.lbDoubleClick
             AddHandler lb.DoubleClick, AddressOf Me.lbDoubleClick
 
 
