@@ -376,6 +376,9 @@ Public Class frmUpdateWaitingListProfile
         For Each row As DataRow In mSelectedData.Rows
             row("EffectiveDate") = effectiveDate
         Next
+        For Each row As DataRow In mData.Rows
+            row("EffectiveDate") = effectiveDate
+        Next
         dgvWaitingListCriteria.Refresh()
     End Sub
     Private Sub UpdateCriteriaExpirationDates()
@@ -385,6 +388,9 @@ Public Class frmUpdateWaitingListProfile
         End If
         Dim expirationDate As Date = uccExpirationDate.Value
         For Each row As DataRow In mSelectedData.Rows
+            row("ExpirationDate") = expirationDate
+        Next
+        For Each row As DataRow In mData.Rows
             row("ExpirationDate") = expirationDate
         Next
         dgvWaitingListCriteria.Refresh()
