@@ -50,7 +50,7 @@ Public Class frmActivities
 
         wacmComboBoxColumn = New DataGridViewComboBoxColumn
         With wacmComboBoxColumn
-            .DataPropertyName = "Events"
+            .DataPropertyName = "EventsCol"
             .HeaderText = "Events"
             .Selected = False
             .Width = 175
@@ -90,7 +90,6 @@ Public Class frmActivities
         myDataGridButtonColumn.UseColumnTextForButtonValue = True
         myDataGridButtonColumn.Width = 60
         myDataGridButtonColumn.Text = "Delete"
-        myDataGridButtonColumn.DefaultCellStyle = DirectCast(AcceptButton, DataGridViewCellStyle)
        
         myDataGridButtonColumn.FlatStyle = FlatStyle.System
 
