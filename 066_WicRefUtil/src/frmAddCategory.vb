@@ -100,7 +100,7 @@ Public Class frmAddCategory
 
         lNewRow.UoM = CStr(Me.cboUOM.SelectedValue)
         lNewRow.Active = "Y"
-        lNewRow.IssuedTo = "N'"
+        lNewRow.IssuedTo = "N"
         lNewRow.Flag = "I"
         ds.EbtCatSubcats.Rows.Add(lNewRow)
 
@@ -167,6 +167,7 @@ Public Class frmAddCategory
             SaveCategory()
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
             HandleException(ex, Text)
         End Try
     End Sub
