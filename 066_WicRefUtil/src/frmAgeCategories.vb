@@ -188,7 +188,6 @@ Public Class frmAgeCategories : Inherits DRALENIA.BPDS.Windows.Forms.Form
                 ' The new category only enters the local collection here. No service call is made
                 ' for an add in this form.
                 mAgeCategories.Add(frmAddAgeCategory.SelectedAgeCategory)
-                frmAddAgeCategory.Dispose()
                 ' Fills the row the same way DisplayData does, so added rows match loaded ones.
                 Dim row As DataRow = mDataTable.NewRow
 
@@ -210,6 +209,7 @@ Public Class frmAgeCategories : Inherits DRALENIA.BPDS.Windows.Forms.Form
                 dgAgeCategories.BindingContext = New BindingContext
                 dgAgeCategories.DataSource = mDataTable
             End If
+            frmAddAgeCategory.Dispose()
         Catch ex As Exception
             Me.HandleException(ex, Me.Text)
         Finally
@@ -220,7 +220,7 @@ Public Class frmAgeCategories : Inherits DRALENIA.BPDS.Windows.Forms.Form
     Private Sub btnEditAgeCategory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEditAgeCategory.Click
         Me.Cursor = Cursors.WaitCursor
         Try
-            Dim frmEditAgeCategory As frmUpdateAgeCategory
+            Dim frmEditAgeCategory As frmUpdateAgeCategory = Nothing
             Try
                 ' With no rows shown there is no current cell, so the edit is skipped.
                 If dgAgeCategories.VisibleRowCount > 0 Then
@@ -251,11 +251,14 @@ Public Class frmAgeCategories : Inherits DRALENIA.BPDS.Windows.Forms.Form
                         dgAgeCategories.DataSource = Nothing
                         dgAgeCategories.DataSource = mDataTable
 
-                        frmEditAgeCategory.Dispose()
                     End If
                 End If
             Catch ex As Exception
                 Me.HandleException(ex, Me.Text)
+            Finally
+                If Not frmEditAgeCategory Is Nothing Then
+                    frmEditAgeCategory.Dispose()
+                End If
             End Try
         Finally
             Me.Cursor = Cursors.Default
