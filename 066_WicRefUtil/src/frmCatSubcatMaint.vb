@@ -305,7 +305,7 @@ Public Class frmCatSubcatMaint
                 ElseIf (dgRow.Cells("Flag").Value <> "D") Then
                     If (dgRow.Cells("Subcat").EditedFormattedValue.ToString().Trim.Length = 0) Then
                         mBrokenRules.Add(Rule.LevelTypeEnum.Error, "Subcategory is required.", "", "CatSubcatGrid")
-                    ElseIf (dgRow.Cells("Subcat").EditedFormattedValue.ToString().Trim.Length < 3 Or Not IsNumeric(dgRow.Cells("Subcat").EditedFormattedValue.ToString())) Then
+                    ElseIf (dgRow.Cells("Subcat").EditedFormattedValue.ToString().Trim.Length <> 3 Or Not IsNumeric(dgRow.Cells("Subcat").EditedFormattedValue.ToString())) Then
                         mBrokenRules.Add(Rule.LevelTypeEnum.Error, "Subcategory must be 3 characters and numeric.", "", "CatSubcatGrid")
                     End If
 
@@ -457,6 +457,9 @@ Public Class frmCatSubcatMaint
 #Region " Event Handlers "
     Private Sub btnAddCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddCategory.Click
         Try
+            SaveIfNeeded()
+            If mChangesToSave Then Exit Sub
+
             Dim frmAddCat As New frmAddCategory
 
             'Setting these properties is required for them to be available to the frmAddCategory
@@ -547,6 +550,9 @@ Public Class frmCatSubcatMaint
     Private Sub frmCatSubcatMaint_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             SaveIfNeeded()
+            If mChangesToSave Then
+                e.Cancel = True
+            End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
         End Try
@@ -560,9 +566,9 @@ Public Class frmCatSubcatMaint
 
                 ' A click on the Delete column alone does not mark the row as changed.
                 If e.ColumnIndex <> Me.dgvSubcategories.Columns("Delete").Index Then
-                    'If you are here the dataset has changes. The dataaset row state flag will
+                    'If you are here the row has changes. The dataaset row state flag will
                     'be changed to changed if the last cell change actually changed the value.
-                    If Me.mSubcats.DataSet.EbtCatSubcats.DataSet.HasChanges Then
+                    If CType(Me.dgvSubcategories.CurrentRow.DataBoundItem, DataRowView).Row.RowState <> DataRowState.Unchanged Then
 
                         Dim strSubCat As String = CStr(Me.dgvSubcategories.CurrentRow.Cells("Subcat").Value)
                         Dim row As dsFoodInstruments.EbtCatSubcatsRow = mSubcats.DataSet.EbtCatSubcats.FindByCatSubcat(cboCategory.SelectedValue, strSubCat)
