@@ -252,6 +252,7 @@ Public Class frmContact
         txtMiddleInitial.Text = mMiddleInitial
         txtLastName.Text = mLastName
         mtbTelephone.Text = mTelephone
+        txtExtension.Text = mExtension
         mtbCellPhone.Text = mCellNumber
         mtbFaxLine.Text = mFaxNumber
         mtbSSN.Text = mSSN
@@ -323,7 +324,11 @@ Public Class frmContact
       End If
     Catch ex As Exception
       ' Load errors are reported through the parent form's handler and not rethrown here.
-      CType(MyBase.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, MyBase.ParentForm.Text)
+      If MyBase.ParentForm Is Nothing Then
+        HandleException(ex, Me.Text)
+      Else
+        CType(MyBase.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, MyBase.ParentForm.Text)
+      End If
     Finally
       rdcol = Nothing
     End Try
@@ -352,7 +357,10 @@ Public Class frmContact
       ' nor saved.
       Verify()
 
+      If mContact Is Nothing Then mContact = New WIC.Common.Contact
+
       With mContact
+        .ContactID = mContactID
         .Salutation = cboSalutation.Text.Trim
         .FirstName = txtFirstName.Text.Trim
         .MiddleInitial = txtMiddleInitial.Text.Trim
