@@ -239,10 +239,10 @@ Public Class frmCounties
         Select Case tbOperations.Buttons.IndexOf(e.Button)
             Case 0
                 'add toolbar icon
-                AddCountyInfo()
+                btnAdd_Click(sender, e)
             Case 1
                 'delete toolbar icon
-                DeleteCountyInfo()
+                btnDelete_Click(sender, e)
             Case 3
                 'expand all toolbar icon
                 tvCounty.ExpandAll()
@@ -554,6 +554,7 @@ Public Class frmCounties
                         'add to tree
                         tvCounty.Nodes(0).Nodes.Add(newNode)
                     End With
+                    objCounty.Dispose()
                 Else
                     objCounty.Dispose()
                 End If
