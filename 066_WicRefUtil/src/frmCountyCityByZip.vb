@@ -222,6 +222,7 @@ Public Class frmCountyCityByZip
                     'select the 1st row of the grid
                     dgCountyCityByZipItems.Select(0)
                 End If
+                mfrmUpdateCountyCityByZip.Dispose()
             Else
                 MsgBox(WIC.Common.ResourceManager.GetString(5109D, "add", "County/City by ZIP Code"), MsgBoxStyle.Exclamation, Text)
             End If
@@ -314,6 +315,7 @@ Public Class frmCountyCityByZip
                         'in memory/grid before the edit is cancelled
                         lCountyCityByZipClass.CityName = lCountyCityByZipCity
                         lCountyCityByZipClass.CountyName = lCountyCityByZipCounty
+                        mfrmUpdateCountyCityByZip.Dispose()
                     End If
                 End If
             Else
@@ -349,9 +351,9 @@ Public Class frmCountyCityByZip
                         ' row number refers to the next item.
                         lTranslator.toXML(mCountyCityByZipItems(dgCountyCityByZipItems.CurrentCell.RowNumber), lSelectedObjectXML)
 
-                        mCountyCityByZipItems.RemoveAt(dgCountyCityByZipItems.CurrentCell.RowNumber)
-
                         lSelectedObjectXML = WIC.ServiceAgents.ServiceInstance.SystemServices.DeleteCountyCityByZip(lSelectedObjectXML)
+
+                        mCountyCityByZipItems.RemoveAt(dgCountyCityByZipItems.CurrentCell.RowNumber)
 
                         dgCountyCityByZipItems.DataSource = Nothing
 
