@@ -152,7 +152,7 @@ Public Class frmDocuments
             Next
 
             If Not hasDataChanged Then
-                If (Me.mDisplayedDictionaryListItems.DeletedItems IsNot Nothing) AndAlso Me.mDisplayedDictionaryListItems.Count > 0 Then
+                If (Me.mDisplayedDictionaryListItems.DeletedItems IsNot Nothing) AndAlso Me.mDisplayedDictionaryListItems.DeletedItems.Count > 0 Then
                     hasDataChanged = True
                 End If
             End If
