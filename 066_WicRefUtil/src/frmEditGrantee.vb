@@ -172,6 +172,7 @@ Public Class frmEditGrantee
         If Me.lstSelectedAgencies.Items.Count = 0 Then
             Me.lstSelectedAgencies.Enabled = False
             Me.btnRemove.Enabled = False
+            Me.btnRemove.Image = resource.GetImage(102D)
         Else
             Me.lstSelectedAgencies.Enabled = True
             If Me.lstSelectedAgencies.SelectedIndices.Count = 0 Then
@@ -432,7 +433,11 @@ Public Class frmEditGrantee
         End Try
     End Sub
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        SaveChanges()
+        Try
+            SaveChanges()
+        Catch ex As Exception
+            HandleException(ex, Me.Text)
+        End Try
     End Sub
     Private Sub txtGranteeName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtGranteeName.KeyPress
         Try
