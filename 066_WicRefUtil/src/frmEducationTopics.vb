@@ -194,6 +194,7 @@ Public Class frmEducationTopics
                     dgEducationTopics.Select(0)
 
                 End If
+                form.Dispose()
             Else
                 MsgBox(ResourceManager.GetString(ResourceManager.ErrorCodes.NO_PERMISSION, "add", "Education Topic"), MsgBoxStyle.Exclamation, Text)
             End If
@@ -236,7 +237,6 @@ Public Class frmEducationTopics
 
                         '* replace the topic in the collection
                         mEducationTopics(dgEducationTopics.CurrentCell.RowNumber) = form.EducationTopic
-                        form.Dispose()
                         '* refresh grid
                         dgEducationTopics.DataSource = Nothing
                         mEducationTopics.Sort(TopicCodeMappingName, DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
@@ -246,6 +246,7 @@ Public Class frmEducationTopics
                         dgEducationTopics.Select(rowIndex)
 
                     End If
+                    form.Dispose()
 
                 End If
             Else
