@@ -152,6 +152,7 @@ Partial Public Class frmFixedLocations
 
                     dgFixedNighttimeLocation.Select(0)
                 End If
+                dlgFixedNighttimeLocation.Dispose()
             Else
                 MsgBox(ResourceManager.GetString(5109D, "add", FormTitle), MsgBoxStyle.Exclamation, Me.Text)
             End If
@@ -183,7 +184,6 @@ Partial Public Class frmFixedLocations
                     dlgFixedNighttimeLocation.FixedLocationListItems = mFixedLocationListItems
                     If dlgFixedNighttimeLocation.ShowDialog = DialogResult.OK Then
                         mFixedLocationListItems(dgFixedNighttimeLocation.CurrentCell.RowNumber) = dlgFixedNighttimeLocation.SelectedFixedLocation
-                        dlgFixedNighttimeLocation.Dispose()
 
                         dgFixedNighttimeLocation.DataSource = Nothing
                         dgFixedNighttimeLocation.DataSource = mFixedLocationListItems
@@ -191,6 +191,7 @@ Partial Public Class frmFixedLocations
 
                         dgFixedNighttimeLocation.Select(selectedRow)
                     End If
+                    dlgFixedNighttimeLocation.Dispose()
                 End If
             Else
                 MsgBox(ResourceManager.GetString(5109D, "edit", FormTitle), MsgBoxStyle.Exclamation, Me.Text)
