@@ -276,7 +276,7 @@ Public Class frmFoodDistributionItems
       ' Adding requires read-write access to distribution item setup. Without it, a message naming
       ' the action is shown and nothing changes.
       If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.ReadWrite, FeatureTypeEnum.FoodDistributionItemSetup) Then
-        Dim frm As New frmUpdateFoodDistributionItem
+        Using frm As New frmUpdateFoodDistributionItem
         ' Display add mode
         frm.FormMode = FormModeTypeEnum.Add
         ' Set the state EBT flag to enable/disable EBT in the update form
@@ -292,6 +292,7 @@ Public Class frmFoodDistributionItems
           dgFoodDistributionItems.DataSource = mFoodDistributionItems
 
         End If
+        End Using
       Else
         MsgBox(WIC.Common.ResourceManager.GetString( _
                  5109D, New String() {"add", "Distribution Item"}), _
@@ -317,7 +318,7 @@ Public Class frmFoodDistributionItems
           ' must match the collection's order.
           Dim selectedFoodDistributionItem As FoodDistributionItem = mFoodDistributionItems(Me.dgFoodDistributionItems.CurrentCell.RowNumber)
 
-          Dim frm As New frmUpdateFoodDistributionItem
+          Using frm As New frmUpdateFoodDistributionItem
           ' Display edit mode
           frm.FormMode = FormModeTypeEnum.Edit
           ' Set the selected FDI
@@ -345,6 +346,7 @@ Public Class frmFoodDistributionItems
             frm.Dispose()
 
           End If
+          End Using
 
         End If
       Else
