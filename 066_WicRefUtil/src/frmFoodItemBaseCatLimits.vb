@@ -724,6 +724,10 @@ Partial Public Class frmFoodItemBaseCatLimits
         ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles dgv.UserDeletingRow
         Dim r As MsgBoxResult
         Try
+            If Not (e.Row.Cells(dgvCols.C2Key).Value Is Nothing) AndAlso CategoryHasFoodItemLimits(e.Row.Cells(dgvCols.C2Key).Value.ToString) Then
+                e.Cancel = True
+                Exit Sub
+            End If
             r = MsgBox(CONFIRMDELETE_MSG, MsgBoxStyle.YesNo, Me.Text)
             If r = MsgBoxResult.No Then
                 e.Cancel = True
@@ -796,7 +800,8 @@ Partial Public Class frmFoodItemBaseCatLimits
                 Dim errorMsg As String = ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.CommodityFileReferenceDataEditText_DataTypeError).Replace("{Control Label}", controlLabel)
                 MsgBox(errorMsg, MsgBoxStyle.Exclamation, Me.Text)
                 dgv.CurrentCell = dgv.Rows(e.RowIndex).Cells(e.ColumnIndex)
-
+                dgv.CancelEdit()
+                e.Cancel = True
                 Exit Sub
             End If
             Dim basemsg As String = "Unable to change to new value for "
