@@ -55,10 +55,10 @@ Partial Public Class frmFoodItemWizard
                     End If
                     frm1.FoodItemInfo = mFoodItemInfo
                     DockForm(Me.frm1)
-                    frm1.UnhideHalo()
+                    If (Not Me.frm1 Is Nothing) Then frm1.HideHalo()
                     If (Not frm2 Is Nothing) Then frm2.HideHalo()
                     If (Not frm3 Is Nothing) Then frm3.HideHalo()
-                    If (Not Me.frm1 Is Nothing) Then frm1.HideHalo()
+                    frm1.UnhideHalo()
                     frm1.Show()
 
                 Case 2
@@ -141,7 +141,12 @@ Partial Public Class frmFoodItemWizard
                 msg = "Do you want to save your changes?"
                 Select Case MsgBox(msg, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question Or MsgBoxStyle.OkCancel, Me.Text)
                     Case MsgBoxResult.Yes ' Yes
-                        Me.Finish()
+                        Try
+                            Me.Finish()
+                        Catch
+                            e.Cancel = True
+                            Throw
+                        End Try
 
                     ' No closes the wizard without saving.
                     Case MsgBoxResult.No
