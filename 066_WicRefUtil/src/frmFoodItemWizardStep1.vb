@@ -222,8 +222,8 @@ Public Class frmFoodItemWizardStep1
         End If
 
         If mFoodItemInfo IsNot Nothing AndAlso mFoodItemInfo.FoodItem IsNot Nothing Then
-            cboBaseFoodCategory.SelectedValue = mFoodItemInfo.FoodItem.BaseFoodCategoryId
             cboBaseFoodCategory.Enabled = False
+            cboBaseFoodCategory.SelectedValue = mFoodItemInfo.FoodItem.BaseFoodCategoryId
             txtDescription.Text = mFoodItemInfo.FoodItem.Description
             If mFoodItemInfo.FoodItem.IsPack Then
                 chkMultipleItems.Checked = True
