@@ -772,6 +772,7 @@ Public Class frmFoodItemWizardStep2
                 Dim n As String = dgv.Columns(e.ColumnIndex).HeaderText
                 Dim s As String = ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.Numeric).Replace("{Control Label}", n)
                 MsgBox(s, vbExclamation, Me.Text)
+                e.Cancel = True
                 dgv.CurrentCell = dgv.Rows(e.RowIndex).Cells(e.ColumnIndex)
                 Exit Sub
             Else
@@ -780,6 +781,7 @@ Public Class frmFoodItemWizardStep2
                     Dim n As String = dgv.Columns(e.ColumnIndex).HeaderText
                     Dim s As String = ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.Numeric).Replace("{Control Label}", n)
                     MsgBox(s, vbExclamation, Me.Text)
+                    e.Cancel = True
                     dgv.CurrentCell = dgv.Rows(e.RowIndex).Cells(e.ColumnIndex)
                     Exit Sub
                 End If
@@ -911,6 +913,7 @@ Public Class frmFoodItemWizardStep2
 
             Dim n As String = dgv.Columns(e.ColumnIndex).HeaderText
             Dim s As String = ResourceManager.EditStrings(ResourceManager.EditErrorMessagesTypeEnum.Numeric).Replace("{Control Label}", n)
+            MsgBox(s, vbExclamation, Me.Text)
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
