@@ -323,6 +323,7 @@ Public Class frmFoodItems
                     Next
 
                     mdsFoodItems.Tables(0).Rows.Add(newrow)
+                    newrow.AcceptChanges()
                 End If
             Else
                 MsgBox(ResourceManager.GetString(5109D, New String() {"add", "Food Item"}), MsgBoxStyle.Exclamation, Me.Text)
@@ -397,7 +398,9 @@ Public Class frmFoodItems
             dgv.Rows(rowNumber).Cells("FoodItemID").Value = mFoodItems.Item(FoodItemIndex).FoodItemId
             dgv.Rows(rowNumber).Cells("FoodItem").Value = mFoodItems.Item(FoodItemIndex).Description
             dgv.Rows(rowNumber).Cells("isActive").Value = mFoodItems.Item(FoodItemIndex).IsActive
+            CType(dgv.Rows(rowNumber).DataBoundItem, DataRowView).Row.AcceptChanges()
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -483,7 +486,9 @@ Public Class frmFoodItems
                         If dgv.Rows(rowCount).Cells(dgvCols.FoodItemID).Value = FoodItemID Then
                             ' The item's bound row is deleted, as the .NET Framework's RemoveAt of a bound row does: Mono's refuses
                             ' to hide the row at the currency manager's position, and its RemoveAt leaves the table's row.
-                            CType(dgv.Rows(rowCount).DataBoundItem, DataRowView).Delete()
+                            Dim deleted As DataRowView = CType(dgv.Rows(rowCount).DataBoundItem, DataRowView)
+                            deleted.Delete()
+                            deleted.Row.AcceptChanges()
                         End If
                     Next
                     ' Reapplies the search text to the remaining rows.
@@ -569,7 +574,29 @@ Public Class frmFoodItems
                     If dgv.CurrentCell IsNot Nothing Then
                         btnEdit_Click(Nothing, Nothing)
                     End If
-                Case Chr(40)
+                Case Else
+                    If Utilities.IsAlphanumeric(AscW(e.KeyChar)) = True Then
+
+                        ' Typing into the search prompts first because the filter change reloads
+                        ' the rows being ordered.
+                        mDialogResult = CheckandSaveChanges("")
+                        If mDialogResult <> Windows.Forms.DialogResult.Cancel Then
+                            e.Handled = False
+                        Else
+                            e.Handled = True
+                        End If
+                    End If
+            End Select
+        Catch ex As Exception
+            HandleException(ex, Me.Text)
+        End Try
+    End Sub
+
+    Private Sub txtFilter_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtFilter.KeyDown
+
+        Try
+            Select Case e.KeyCode
+                Case Keys.Down
                     Dim curIndex As Integer = dgv.CurrentCellAddress.Y
                     Dim i As Integer
                     For i = curIndex + 1 To dgv.Rows.Count - 1
@@ -579,7 +606,7 @@ Public Class frmFoodItems
                         End If
                     Next
                     e.Handled = True
-                Case Chr(38)
+                Case Keys.Up
                     Dim curIndex As Integer = dgv.CurrentCellAddress.Y
                     Dim i As Integer
                     For i = curIndex - 1 To 0 Step -1
@@ -589,21 +616,9 @@ Public Class frmFoodItems
                         End If
                     Next
                     e.Handled = True
-
-                Case Else
-                    If Utilities.IsAlphanumeric(AscW(e.KeyChar)) = True Then
-
-                        ' Typing into the search prompts first because the filter change reloads
-                        ' the rows being ordered.
-                        mDialogResult = CheckandSaveChanges("")
-                        If mDialogResult = Windows.Forms.DialogResult.Yes Or Windows.Forms.DialogResult.No Then
-                            e.Handled = False
-                        Else
-                            e.Handled = True
-                        End If
-                    End If
             End Select
         Catch ex As Exception
+            HandleException(ex, Me.Text)
         End Try
     End Sub
 
@@ -851,6 +866,7 @@ Public Class frmFoodItems
                 cboFoodCategory.SelectedIndex = mLastCategoryIndex
                 HandleException(ex, Me.Text)
             Finally
+                RemoveHandler cboFoodCategory.SelectedValueChanged, AddressOf cboFoodCategory_SelectedValueChanged
                 AddHandler cboFoodCategory.SelectedValueChanged, AddressOf cboFoodCategory_SelectedValueChanged
             End Try
         End If
@@ -958,7 +974,7 @@ Public Class frmFoodItems
                     mHasChanges = False
                     mChangedSortOrder.Clear()
                     ' Reverts the swapped cells to the values last accepted, which are those from
-                    ' load or the last save.
+                    ' load, the last save or the last add, edit or delete.
                     mdsFoodItems.Tables(0).RejectChanges()
                     LoadGridBasedOnFilters()
                     mEventCancelled = False
@@ -1025,6 +1041,10 @@ Public Class frmFoodItems
             'Get the indexes of the 2 rows that are switching sort order
             Dim currentrowIndex As Integer = dgv.CurrentCell.RowIndex
             Dim switchrowIndex As Integer = currentrowIndex + i
+            Do While switchrowIndex >= 0 AndAlso switchrowIndex < dgv.RowCount AndAlso Not dgv.Rows(switchrowIndex).Visible
+                switchrowIndex += i
+            Loop
+            If switchrowIndex < 0 OrElse switchrowIndex >= dgv.RowCount Then Exit Sub
 
             Dim currentrowFooditemId As Integer
             Dim switchrowFooditemId As Integer
@@ -1148,6 +1168,7 @@ Public Class frmFoodItems
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If mHasChanges = True Then
+            mdsFoodItems.Tables(0).AcceptChanges()
             SaveSortOrder()
         End If
         mHasChanges = False
