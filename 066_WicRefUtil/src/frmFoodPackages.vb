@@ -267,7 +267,7 @@ Public Class frmFoodPackages
 						' Items whose FoodItemId is zero or negative get no node.
 						If currentFoodPackageItem.FoodItemId > CInt(0) Then
 							foodPackageItemNode.Text = GetFoodPackageItemDescription(currentFoodPackageItem)
-							currentFoodPackage.TotalQuantity = totalQuantity + currentFoodPackageItem.SuggestedQuantity
+							currentFoodPackage.TotalQuantity = currentFoodPackage.TotalQuantity + currentFoodPackageItem.SuggestedQuantity
 							foodPackageItemNode.Tag = FoodPackageItemRef
 							foodPackageItemNode.SelectedValue1 = CStr(currentFoodPackage.FoodPackageId)
 							foodPackageItemNode.SelectedValue2 = CStr(currentFoodPackageItem.FoodPackageItemId)
@@ -675,6 +675,8 @@ Public Class frmFoodPackages
 					checkPreview.StartPosition = FormStartPosition.CenterScreen
 					checkPreview.Text = "Food Package Distribution Preview"
 					checkPreview.ShowDialog()
+					previewDocument.Dispose()
+					checkPreview.Dispose()
 			End Select
 		Catch ex As Exception
 			HandleException(ex, Me.Text)
@@ -874,7 +876,10 @@ Public Class frmFoodPackages
 						updateFoodPackageItem.WicStatusCode = mFoodPackageInfo.FoodPackages.Item(tvFoodPackage.SelectedNode.Parent.Index).WicStatusCode
 
 						If updateFoodPackageItem.ShowDialog = DialogResult.OK Then
-							mFoodPackageInfo.FoodPackageItems.Add(updateFoodPackageItem.SelectedFoodPackageItem)
+							If updateFoodPackageItem.SelectedFoodPackageItem IsNot currentFoodPackageItem Then
+								mFoodPackageInfo.FoodPackageItems.Remove(currentFoodPackageItem)
+								mFoodPackageInfo.FoodPackageItems.Add(updateFoodPackageItem.SelectedFoodPackageItem)
+							End If
 							With updateFoodPackageItem
 								Me.tvFoodPackage.SelectedNode.Text = GetFoodPackageItemDescription(updateFoodPackageItem.SelectedFoodPackageItem)
 
