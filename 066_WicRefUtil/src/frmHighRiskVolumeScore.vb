@@ -84,6 +84,7 @@ Public Class frmHighRiskVolumeScore
                 btnDelete.Enabled = True
 
             Else
+                mSelectedHighRiskVolumeScore = Nothing
                 btnEdit.Enabled = False
                 btnDelete.Enabled = False
             End If
@@ -134,6 +135,7 @@ Public Class frmHighRiskVolumeScore
                         DisplayGridData()
                     End If
                 End If
+                form.Dispose()
             Else
                 MsgBox(WIC.Common.ResourceManager.GetString(5109, "add", "High Risk Volume Score"), MsgBoxStyle.Exclamation, Me.Text)
             End If
@@ -174,13 +176,13 @@ Public Class frmHighRiskVolumeScore
 
 
                 If form.ShowDialog() = DialogResult.OK Then
-                    form.Dispose()
                     DisplayGridData()
                     ' The reload moves the selection back to the top, so the edited position is
                     ' reselected. This goes by row index, not by record.
                     dgHighRiskVolumeScore.Select(rowNumber)
 
                 End If
+                form.Dispose()
             Else
                 MsgBox(WIC.Common.ResourceManager.GetString(5109, "edit", "High Risk Volume Score"), MsgBoxStyle.Exclamation, Me.Text)
             End If
