@@ -456,6 +456,11 @@ Public Class frmMaintainImagesAndLogos
                 oDs.Dispose()
             End If
 
+            If Not oFrm Is Nothing Then
+                oFrm.Dispose()
+                oFrm = Nothing
+            End If
+
         End Try
 
     End Sub
@@ -484,6 +489,11 @@ Public Class frmMaintainImagesAndLogos
             Me.Cursor = Cursors.Default
             If oDs IsNot Nothing Then
                 oDs.Dispose()
+            End If
+
+            If Not oFrm Is Nothing Then
+                oFrm.Dispose()
+                oFrm = Nothing
             End If
 
         End Try
