@@ -305,6 +305,7 @@ Public Class frmMaintainImagesAndLogosAddNew
                                                     End If
                                                 Loop While cnt > 0
 
+                                                fileContents.Position = 0
                                                 Using fileBuffer As New MemoryStream
 
                                                     Using img As Image = Image.FromStream(fileContents)
