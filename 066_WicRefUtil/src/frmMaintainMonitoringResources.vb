@@ -262,7 +262,7 @@ Public Class frmMaintainMonitoringResources
         If oSelectedRow IsNot Nothing Then
             ' An empty or null IsNoDelete counts as deletable. Only a True value blocks the
             ' delete.
-            If String.IsNullOrEmpty(oSelectedRow.Cells(dgvCols.IsNoDelete).Value) OrElse Not CBool(oSelectedRow.Cells(dgvCols.IsNoDelete).Value) Then 'Check if the resource is in use.
+            If TypeOf oSelectedRow.Cells(dgvCols.IsNoDelete).Value Is DBNull OrElse String.IsNullOrEmpty(oSelectedRow.Cells(dgvCols.IsNoDelete).Value) OrElse Not CBool(oSelectedRow.Cells(dgvCols.IsNoDelete).Value) Then 'Check if the resource is in use.
                 If (AskQuestion(String.Format(ResourceManager.GetString(10617), "delete", "monitoring resource"), Me.Text) = Windows.Forms.DialogResult.Yes) Then
 
                     If TypeOf oSelectedRow.DataBoundItem Is DataRowView Then
