@@ -186,9 +186,9 @@ Public Class frmMaintainMonitoringResourcesAddNew
 
             Select Case Me.FormMode
                 Case FormModeTypeEnum.Add
-                    ' All inputs start disabled. Each option's Click handler enables its own
-                    ' input.
-                    cboStaff.Enabled = False
+                    ' The staff input starts enabled because its option is checked here; the
+                    ' others start disabled. Each option's Click handler enables its own input.
+                    cboStaff.Enabled = True
                     txtIndividual.Enabled = False
                     txtGroup.Enabled = False
                     rdoStaff.Checked = True
