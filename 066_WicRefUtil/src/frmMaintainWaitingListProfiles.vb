@@ -59,7 +59,7 @@ Public Class frmMaintainWaitingListProfiles
             MsgBox(ResourceManager.GetString(5109D, New String() {"add", "Waiting List Profile"}), MsgBoxStyle.Exclamation, Me.Text)
             Exit Sub
         End If
-        Dim objWaitingListProfile As New frmUpdateWaitingListProfile()
+        Using objWaitingListProfile As New frmUpdateWaitingListProfile()
         objWaitingListProfile.FormMode = FormModeTypeEnum.Add
         objWaitingListProfile.WaitingListEligibilityProfiles = Me.mWaitingListEligibilityProfiles
 
@@ -68,6 +68,7 @@ Public Class frmMaintainWaitingListProfiles
         If objWaitingListProfile.ShowDialog() = DialogResult.OK Then
             DisplayData()
         End If
+        End Using
     End Sub
     Private Sub btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
 
@@ -75,7 +76,7 @@ Public Class frmMaintainWaitingListProfiles
             MsgBox(ResourceManager.GetString(5109D, New String() {"edit", "Waiting List Profile"}), MsgBoxStyle.Exclamation, Me.Text)
             Exit Sub
         End If
-        Dim objWaitingListProfile As New frmUpdateWaitingListProfile()
+        Using objWaitingListProfile As New frmUpdateWaitingListProfile()
         objWaitingListProfile.FormMode = FormModeTypeEnum.Edit
         ' The grid's current row number is used directly as the index into the collection.
         objWaitingListProfile.SelectedWaitingListEligibilityProfile = Me.mWaitingListEligibilityProfiles.Item(dgWaitingListProfiles.CurrentCell.RowNumber)
@@ -85,6 +86,7 @@ Public Class frmMaintainWaitingListProfiles
         If objWaitingListProfile.ShowDialog() = DialogResult.OK Then
             DisplayData()
         End If
+        End Using
     End Sub
 
     Private Sub dgWaitingListProfiles_SelectionChanged() Handles dgWaitingListProfiles.SelectionChanged
