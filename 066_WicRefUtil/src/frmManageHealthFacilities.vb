@@ -161,7 +161,7 @@ Public Class frmManageHealthFacilities
 					            FeatureTypeEnum.ADMINSTER_HEALTH_FACILITY _
 					        ) _
 			) Then
-				Dim frmUpdHealthFacility As New frmUpdateHealthFacility
+				Using frmUpdHealthFacility As New frmUpdateHealthFacility
 
 				frmUpdHealthFacility.FormMode = FormModeTypeEnum.Add
 				frmUpdHealthFacility.HealthFacilities = mHealthFacilities
@@ -180,6 +180,7 @@ Public Class frmManageHealthFacilities
 					dgHealthFacilities.Select(0)
 
 				End If
+				End Using
 			Else
 				MsgBox(ResourceManager.GetString(5109D, "add", "Health Facility"), _
 					    MsgBoxStyle.Exclamation, Me.Text)
@@ -211,7 +212,7 @@ Public Class frmManageHealthFacilities
 					' The row is saved so the same facility can be reselected after rebinding.
 					rowNumber = dgHealthFacilities.CurrentCell.RowNumber
 
-					Dim frmUpdateHealthFacility As New frmUpdateHealthFacility
+					Using frmUpdateHealthFacility As New frmUpdateHealthFacility
 					frmUpdateHealthFacility.FormMode = FormModeTypeEnum.Update
 					frmUpdateHealthFacility.HealthFacility = healthFacility
 					frmUpdateHealthFacility.HealthFacilities = mHealthFacilities
@@ -232,6 +233,7 @@ Public Class frmManageHealthFacilities
 						dgHealthFacilities.Select(rowNumber)
 
 					End If
+					End Using
 				End If
 			Else
 				MsgBox( _
@@ -272,16 +274,16 @@ Public Class frmManageHealthFacilities
 						' The row is serialized before RemoveAt, because both calls read the same
 						' current row index, and the removal shifts the rows below it.
 						translator.toXML(mHealthFacilities.Item(dgHealthFacilities.CurrentCell.RowNumber), data)
-						' The row leaves the local list before the service call. If
-						' DeleteHealthFacility throws, the handler below reports it, but the grid
-						' still omits the row.
-						mHealthFacilities.RemoveAt(dgHealthFacilities.CurrentCell.RowNumber)
+						' The row leaves the local list only after the service call. If
+						' DeleteHealthFacility throws, the handler below reports it, and the grid
+						' still shows the row.
 
 
 						'---------------------------------------------------------------------------
 						' Delete the health facility
 						'---------------------------------------------------------------------------
 						data = ServiceInstance.ParticipantServices.DeleteHealthFacility(data)
+						mHealthFacilities.RemoveAt(dgHealthFacilities.CurrentCell.RowNumber)
 
 
 						'-----------------------------------------------------------------------
