@@ -221,6 +221,7 @@ Public Class frmMaterials
         If e.ColumnIndex = Me.dgvMaterials.Columns.Item("Delete").Index Then
             ' The new-row placeholder has nothing to delete.
             If Me.dgvMaterials.Rows(e.RowIndex).IsNewRow Then Exit Sub
+            If Me.dgvMaterials.ReadOnly Then Exit Sub
 
             If cell.Enabled = False Then
 
@@ -332,6 +333,7 @@ Public Class frmMaterials
     Private Sub dgvMaterials_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMaterials.CellContentClick
         If e.ColumnIndex = 3 AndAlso e.RowIndex > -1 Then ' Checkbox
             If Me.dgvMaterials.Rows(e.RowIndex).IsNewRow Then Exit Sub
+            If Me.dgvMaterials.ReadOnly Then Exit Sub
             If String.IsNullOrEmpty(Me.dgvMaterials.Rows(e.RowIndex).Cells(2).Value.ToString) Then
                 Dim ErrMsg As String = String.Empty
                 ErrMsg = "An entry is required for the Name of the material."
@@ -443,7 +445,17 @@ Public Class frmMaterials
             If materialRow IsNot Nothing Then
                 ' allow to be called after this sub is exiting
 
-                Me.dgvMaterials.BeginInvoke(New DGVDelegate(AddressOf ReSelectDataGridViewRow), New Object() {materialRow})
+                Dim rowPosition As Short = -1
+                For Each gridRow As DataGridViewRow In Me.dgvMaterials.Rows
+                    If Not gridRow.IsNewRow AndAlso Not IsDBNull(gridRow.Cells(0).Value) AndAlso CInt(gridRow.Cells(0).Value) = MaterialID Then
+                        rowPosition = CShort(gridRow.Index)
+                        Exit For
+                    End If
+                Next
+
+                If rowPosition >= 0 Then
+                    Me.dgvMaterials.BeginInvoke(New DGVDelegate(AddressOf ReSelectDataGridViewRow), New Object() {rowPosition})
+                End If
 
             Else
 
@@ -715,7 +727,7 @@ Public Class frmMaterials
                 ' The grid shows only the selected category, so its code is the row's category.
                 WicStatus = CStr(Me.cboWICStatus.SelectedValue)
                 With Me.dgvMaterials.Rows(RowIndex)
-                    Name = .Cells(Materials.MATERIAL.NAMEColumn.ColumnName).Value
+                    Name = Convert.ToString(.Cells(Materials.MATERIAL.NAMEColumn.ColumnName).Value)
                     ActiveCell = .Cells(Materials.MATERIAL.ACTIVEColumn.ColumnName)
                     ' A null Active value is passed on as Nothing rather than Y or N.
                     If ActiveCell.Value Is DBNull.Value Then
@@ -747,6 +759,8 @@ Public Class frmMaterials
 
         Catch exc As Exception
             Throw exc
+        Finally
+            mActiveStatusChanged = False
         End Try
     End Sub
 
@@ -1129,7 +1143,7 @@ Public Class frmMaterials
             For row = 0 To Me.dgvMaterials.Rows.Count - 1
                 ' The last grid row is the new-row placeholder, so a blank name there is not
                 ' reported.
-                If String.IsNullOrEmpty(Me.dgvMaterials.Rows(row).Cells(2).Value) And row <> Me.dgvMaterials.Rows.Count - 1 Then
+                If String.IsNullOrEmpty(Convert.ToString(Me.dgvMaterials.Rows(row).Cells(2).Value)) And row <> Me.dgvMaterials.Rows.Count - 1 Then
                     mBrokenRules.Add(Rule.LevelTypeEnum.Fatal, _
                         "An entry is required for the Name of the material.", _
                         "", _
@@ -1140,7 +1154,7 @@ Public Class frmMaterials
                 ' reported once, at the later row. "Milk" and "MILK" clash; "Milk " and "Milk" do
                 ' not, since no trimming is done. Only rows in the grid are compared, which means
                 ' the current category only.
-                If Not String.IsNullOrEmpty(Me.dgvMaterials.Rows(row).Cells(2).Value) Then
+                If Not String.IsNullOrEmpty(Convert.ToString(Me.dgvMaterials.Rows(row).Cells(2).Value)) Then
                     For nextRow = 0 To row - 1
                         If Me.dgvMaterials.Rows(row).Cells(2).Value.ToString.ToUpper = Me.dgvMaterials.Rows(nextRow).Cells(2).Value.ToString.ToUpper Then
                             mBrokenRules.Add(Rule.LevelTypeEnum.Fatal, _
