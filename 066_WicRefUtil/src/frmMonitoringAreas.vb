@@ -67,8 +67,8 @@ Public Class frmMonitoringAreas
 
         HelpProvider1.HelpNamespace = AppDomain.CurrentDomain.BaseDirectory & GetHelpPath(MainExecutableEnum.PrintShopVendor, MainExecutableModeEnum.Normal)
         HelpProvider1.SetHelpNavigator(Me, HelpNavigator.TopicId)
-        HelpProvider1.SetHelpKeyword(Me, "400700")    'Monitoring Areas
         HelpProvider1.SetHelpKeyword(Me, "403400")    'Setting up a Health Department
+        HelpProvider1.SetHelpKeyword(Me, "400700")    'Monitoring Areas
 
         Dim vt As dsViolationTypes = Instance.VendorServicesAgent.GetViolationTypes
         Dim tempDic As Dictionary(Of String, String) = vt.GetViolationTypeDictionary
@@ -557,6 +557,9 @@ Public Class frmMonitoringAreas
                             ' then runs again, but it skips the prompt because the result is no
                             ' longer Cancel.
                             btnOK_Click(Nothing, Nothing)
+                            If DialogResult <> System.Windows.Forms.DialogResult.OK Then
+                                e.Cancel = True
+                            End If
                     End Select
                 End If
             End If
