@@ -185,6 +185,7 @@ Public Class frmNotification
             End If
         Catch ex As Exception
             HandleException(ex, Me.Text)
+            myValid = False
         End Try
         Return myValid
     End Function
@@ -406,7 +407,7 @@ Public Class frmNotification
     ''' <param name="e">The event arguments</param>
     ''' <remarks></remarks>
     Private Sub dgvNotification_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvNotification.CellClick
-        If (e.ColumnIndex = dgvNotification.Columns(COL_DELETE).Index) Then
+        If e.RowIndex >= 0 AndAlso (e.ColumnIndex = dgvNotification.Columns(COL_DELETE).Index) Then
             DeleteCurrentRow()
         End If
     End Sub
@@ -437,7 +438,7 @@ Public Class frmNotification
     End Sub
 
     Private Sub dgvNotification_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvNotification.DataError
-        If (e.Context Or DataGridViewDataErrorContexts.Formatting) <> 0 Then
+        If (e.Context And DataGridViewDataErrorContexts.Formatting) <> 0 Then
             If TypeOf sender Is DataGridView Then
                 Dim dataGridView As DataGridView = CType(sender, DataGridView)
                 If TypeOf dataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex) Is DataGridViewComboBoxCell Then
@@ -462,6 +463,7 @@ Public Class frmNotification
         If TypeOf e.Control Is TextBox Then
             ' The key filter is attached to every text editing control, but it only acts on the
             ' name columns.
+            RemoveHandler e.Control.KeyPress, AddressOf dgvNotificationCellKeyPress
             AddHandler e.Control.KeyPress, AddressOf dgvNotificationCellKeyPress
         ElseIf TypeOf e.Control Is ComboBox Then
             Dim value As Object = CType(sender, DataGridView).CurrentCell.Value
@@ -518,7 +520,8 @@ Public Class frmNotification
                             dgvNotification.BindingContext(dgvNotification.DataSource).EndCurrentEdit()
                         End If
                     End If
-                    SaveChanges()
+                    e.Cancel = True
+                    e.Cancel = Not SaveChanges()
                 End If
             End If
         Catch ex As Exception
