@@ -210,7 +210,7 @@ Public Class frmOtherWicPrograms
                             If lXml = "" Then
                                 RemoveOtherWicProgram()
                                 DisplayData()
-                            ElseIf lXml.IndexOf("FK_OTHWICPGMSRV_OTHWICPGM") > 0 Then
+                            ElseIf lXml.IndexOf("FK_OTHWICPGMSRV_OTHWICPGM") >= 0 Then
                                 'BR.70 - other wic program can not be deleted while the other wic program is linked to one or more vendor for other program served
                                 lRuleCollection = New Rules
                                 lRuleCollection.Add(New DRALENIA.BPDS.Rule(Rule.LevelTypeEnum.ERROR, mSelectedOtherWicProgram.Name & " cannot be deleted because it is linked to Vendors for other programs served.", "", ""))
@@ -219,6 +219,8 @@ Public Class frmOtherWicPrograms
                                     ' HandleException.
                                     Throw New DRALENIA.BPDS.FormVerificationException(lRuleCollection)
                                 End If
+                            Else
+                                Throw New Exception(lXml)
                             End If
 
                         End If  '(MsgBox
@@ -250,6 +252,7 @@ Public Class frmOtherWicPrograms
                 If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Maintain, FeatureTypeEnum.OthrWicPgmsCrud) Then
 
                     lDialog = New frmUpdateOtherWicPrograms
+                    Using lDialog
                     lDialog.FormMode = FormModeTypeEnum.Add
                     If lDialog.ShowDialog = DialogResult.OK Then
                         ' The dialog's object is added as returned; nothing is re-read from the
@@ -257,6 +260,7 @@ Public Class frmOtherWicPrograms
                         mOtherWicPrograms.Add(lDialog.SelectedOtherWicProgram)
                         DisplayData()
                     End If
+                    End Using
                 Else
                     MsgBox(ResourceManager.GetString(5109D, "add", "Other WIC Program"), MsgBoxStyle.Exclamation, Me.Text)
 
@@ -286,6 +290,7 @@ Public Class frmOtherWicPrograms
                         ' Kept because DisplayData moves the selection back to the first row.
                         lRowNumber = CInt(dgOtherProgram.CurrentCell.RowNumber)
                         lDialog = New frmUpdateOtherWicPrograms
+                        Using lDialog
                         lDialog.FormMode = FormModeTypeEnum.Edit
                         lDialog.SelectedOtherWicProgram = mSelectedOtherWicProgram
                         If lDialog.ShowDialog = DialogResult.OK Then
@@ -294,6 +299,7 @@ Public Class frmOtherWicPrograms
                             DisplayData()
                             dgOtherProgram.Select(lRowNumber)
                         End If
+                        End Using
 
                     End If
                 Else
