@@ -484,7 +484,7 @@ Public Class frmRiskFactorAssociation
     Private Sub btnExportToExel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportToExel.Click
         Try
             ' 29587 - Export the data grid.
-            Dim saveFileDialog As New SaveFileDialog()
+            Using saveFileDialog As New SaveFileDialog()
             saveFileDialog.Filter = "Excel files (*.xlsx)|*.xlsx"
             If saveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Dim filePath As String = saveFileDialog.FileName
@@ -497,6 +497,7 @@ Public Class frmRiskFactorAssociation
                 excelConversion.DefaultAllFormatsToText = False
                 excelConversion.ConvertDgvToFile(dgv, strPercentColHeaders, intPercentColIndex, filePath, False, False)
             End If
+            End Using
             ' 29587 - End of Export the data grid.
         Catch ex As Exception
             HandleException(ex, Me.Text)
