@@ -276,6 +276,8 @@ Public Class frmRiskFactorThreshold
                 dgThresholdFormulas.DataSource = mRiskFactorThresholds
                 dgThresholdFormulas.Refresh()
                 dgThresholdFormulas.Select(curRow)
+            Else
+                objForm.Dispose()
             End If
         End If
     End Sub
