@@ -294,6 +294,8 @@ Public Class frmRiskFactors
 
                 End If
 
+                frmUpdateRiskFactor.Dispose()
+
             End If
 
         Catch ex As Exception
@@ -696,6 +698,10 @@ Public Class frmRiskFactors
                         dgRiskFactors.ScrollToRow(currentRowIndex)
 
                     End If
+
+                Else
+
+                    frmUpdateRiskFactor.Dispose()
 
                 End If
 
