@@ -186,13 +186,14 @@ Public Class frmStoreTypes
         Me.Cursor = Cursors.WaitCursor
 
         Try
-            Dim form As frmUpdateStoreType = New frmUpdateStoreType
-            form.FormMode = WIC.Windows.Common.FormModeTypeEnum.Add
-            If form.ShowDialog = DialogResult.OK Then
-                mStoreTypes.Add(form.SelectedStoreType)
-                DisplayData()
-                dgStoreTypes.Select(0)
-            End If
+            Using form As frmUpdateStoreType = New frmUpdateStoreType
+                form.FormMode = WIC.Windows.Common.FormModeTypeEnum.Add
+                If form.ShowDialog = DialogResult.OK Then
+                    mStoreTypes.Add(form.SelectedStoreType)
+                    DisplayData()
+                    dgStoreTypes.Select(0)
+                End If
+            End Using
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
@@ -251,13 +252,12 @@ Public Class frmStoreTypes
                     oStoreType_OLD = CType(oStoreType.Copy, WIC.Vendor.StoreType)
                     mStoreTypes.Item(dgStoreTypes.CurrentCell.RowNumber) = form.SelectedStoreType
 
-
-                    'Dispose the form.
-                    form.Dispose()
-
                     'Refresh the form to reflect the changes.
                     Call DisplayData()
                 End If
+
+                'Dispose the form.
+                form.Dispose()
             End If
 
         Catch ex As Exception
