@@ -939,6 +939,7 @@ Partial Public Class frmUPC
             ' goes straight to GetInfo.
             If AddEditMode = AddEditEnum.EditMultiple Then
                 'only one thing needs to be verified
+                mBrokenRules.Clear()
                 If (Not uccEndDate.Value Is DBNull.Value And Not uccStartDate.Value Is DBNull.Value) Then
                     If uccEndDate.Value < uccStartDate.Value Then
                         mBrokenRules.Add(DRALENIA.BPDS.Rule.LevelTypeEnum.Break, "Start Date must be less than or equal to the End Date.", "", CStr(uccStartDate.Tag))
