@@ -169,7 +169,8 @@ Public Class frmUPCs
         dgvFoodItems.DataSource = mUPCsTable
         dgvFoodItems.Refresh()
 
-        ' mFilteredUPCsTable is merged into here, not replaced or cleared.
+        ' mFilteredUPCsTable is rebuilt from here, so its rows match the grid.
+        mFilteredUPCsTable = New dsUPCs.dtUPCDataTable
         mFilteredUPCsTable.Merge(mUPCsTable)
 
     End Sub
@@ -199,18 +200,19 @@ Public Class frmUPCs
 
                 Dim codes As String() = aplTypes.Split(","c)
                 Dim code As Integer
+                Dim descriptions As New List(Of String)
                 For Each code In codes
 
                     Dim aplTypeList As DictionaryListItems = Dictionary.GetList(Dictionary.DictionaryCategoryEnum.APLType, False, False)
                     ' Code n maps to entry n - 1 of the APL type list in dictionary order, not the
-                    ' description order shown in lbAPLType. Each code is replaced in place in the
-                    ' text, so "1,3" becomes the first and third descriptions joined by ", ". A
+                    ' description order shown in lbAPLType. Each code's description is collected in
+                    ' turn, so "1,3" becomes the first and third descriptions joined by ", ". A
                     ' code that is not a whole number throws.
                     Dim aplTypeDescription As String = aplTypeList(code - 1).Description
-                    aplTypes = aplTypes.Replace(code.ToString, aplTypeDescription)
+                    descriptions.Add(aplTypeDescription)
                 Next
 
-                aplTypes = aplTypes.Replace(",", ", ")
+                aplTypes = String.Join(", ", descriptions.ToArray())
             End If
 
             Return aplTypes
@@ -295,7 +297,7 @@ Public Class frmUPCs
         Dim sb As New StringBuilder
         Dim rd As New LocalReferenceData
         Dim states As New StateProfiles
-        Dim sw As StreamWriter
+        Dim sw As StreamWriter = Nothing
         Dim dsNatl As dsNationalUPCFile
         Dim recCount As Integer
 
@@ -381,6 +383,7 @@ Public Class frmUPCs
         Catch ex As Exception
             Throw ex
         Finally
+            If Not sw Is Nothing Then sw.Close()
             sw = Nothing
             sb = Nothing
         End Try
@@ -537,13 +540,13 @@ Public Class frmUPCs
                         dr.APLTypeText = GetAPLTypeText(dr.APLTYPES)
 
                         mUPCsTable.ImportRow(dr)
-                        mFilteredUPCsTable.ImportRow(dr)
+                        If Not mFilteredUPCsTable Is mUPCsTable Then mFilteredUPCsTable.ImportRow(dr)
                         f.Dispose()
 
                         dgvFoodItems.BindingContext = New BindingContext()
                         dgvFoodItems.DataSource = Nothing
                         dgvFoodItems.AutoGenerateColumns = False
-                        dgvFoodItems.DataSource = mUPCsTable
+                        dgvFoodItems.DataSource = mFilteredUPCsTable
                         dgvFoodItems.Refresh()
                     End If
 
@@ -842,7 +845,7 @@ Public Class frmUPCs
                             End If
                         Next
 
-                        mFilteredUPCsTable.Rows.Remove(d)
+                        If Not mFilteredUPCsTable Is mUPCsTable Then mFilteredUPCsTable.Rows.Remove(d)
                         ' If UPC or description text is entered, the search is run again.
                         ' Otherwise the remaining rows are just rebound.
                         If umeUPC.Text.Trim().Length > 0 Or tbDescription.Text.Trim().Length > 0 Then
