@@ -151,14 +151,14 @@ Public Class frmUpdateAgeCategory
 				Else
 					' In month mode, MinAge and MaxAge hold total months and are split back
 					' into year and month boxes.
-					umeMinYears.Text = mSelectedAgeCategory.MinAge / 12
+					umeMinYears.Text = mSelectedAgeCategory.MinAge \ 12
 					If Val(umeMinYears.Text = 0) And mSelectedAgeCategory.AgeMethodCode = AgeMethodCodeMonths Then
 						umeMinMonths.Text = Val(mSelectedAgeCategory.MinAge)
 					Else
 						umeMinMonths.Text = mSelectedAgeCategory.MinAge - (umeMinYears.Text * 12)
 					End If
 
-					umeMaxYears.Text = mSelectedAgeCategory.MaxAge / 12
+					umeMaxYears.Text = mSelectedAgeCategory.MaxAge \ 12
 					If Val(umeMaxYears.Text = 0) And mSelectedAgeCategory.AgeMethodCode = AgeMethodCodeMonths Then
 						umeMaxMonths.Text = Val(mSelectedAgeCategory.MaxAge)
 					Else
