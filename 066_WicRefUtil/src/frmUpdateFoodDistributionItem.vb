@@ -651,7 +651,7 @@ Partial Public Class frmUpdateFoodDistributionItem
                 ' empty or zero entry is stored as 1; for example, entering 0 saves 1.
                 If mSelectedFoodDistributionItem.FoodCategoryCd = "19" Then
                     Me.umeEBTUnitConv.Value = 0.01
-                ElseIf Me.umeEBTUnitConv.Value Is DBNull.Value Or (Me.umeEBTUnitConv.Value = CDbl(0)) Then
+                ElseIf Me.umeEBTUnitConv.Value Is DBNull.Value OrElse (Me.umeEBTUnitConv.Value = CDbl(0)) Then
                     Me.umeEBTUnitConv.Value = CDbl(1)
                 End If
                 mSelectedFoodDistributionItem.EBTCatSubCatUnitConversion = CDec(Me.umeEBTUnitConv.Value)
@@ -769,6 +769,8 @@ Partial Public Class frmUpdateFoodDistributionItem
 
         ' Nothing here runs unless IsEBTEnabled is set.
         Try
+            Dim distItemId As Integer = 0
+            If Not mSelectedFoodDistributionItem Is Nothing Then distItemId = mSelectedFoodDistributionItem.DistributionItemId
             If Me.IsEBTEnabled Then
                 If chkIsActive.Checked Then
                     'Checking Food Distribution Item active status.
@@ -779,17 +781,17 @@ Partial Public Class frmUpdateFoodDistributionItem
                         ' elsewhere leaves the pair editable. Issued to this item only locks the
                         ' pair. Used elsewhere only clears and unlocks it. Issued and used
                         ' elsewhere blocks reactivation.
-                        If Not Me.IsDistIDCatSubCatIssuedTo(mSelectedFoodDistributionItem.DistributionItemId, CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String)) AndAlso Not Me.IsCatSubCatUsedElseWhere(CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String), mSelectedFoodDistributionItem.DistributionItemId) Then
+                        If Not Me.IsDistIDCatSubCatIssuedTo(distItemId, CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String)) AndAlso Not Me.IsCatSubCatUsedElseWhere(CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String), distItemId) Then
                             Me.cboEbtCategory.Enabled = True
                             Me.cboEbtSubcategory.Enabled = True
                             Me.lblEbtCat.Enabled = True
                             Me.lblEbtSubcat.Enabled = True
-                        ElseIf Me.IsDistIDCatSubCatIssuedTo(mSelectedFoodDistributionItem.DistributionItemId, CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String)) AndAlso Not Me.IsCatSubCatUsedElseWhere(CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String), mSelectedFoodDistributionItem.DistributionItemId) Then
+                        ElseIf Me.IsDistIDCatSubCatIssuedTo(distItemId, CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String)) AndAlso Not Me.IsCatSubCatUsedElseWhere(CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String), distItemId) Then
                             Me.cboEbtCategory.Enabled = False
                             Me.cboEbtSubcategory.Enabled = False
                             Me.lblEbtCat.Enabled = False
                             Me.lblEbtSubcat.Enabled = False
-                        ElseIf Not Me.IsDistIDCatSubCatIssuedTo(mSelectedFoodDistributionItem.DistributionItemId, CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String)) AndAlso Me.IsCatSubCatUsedElseWhere(CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String), mSelectedFoodDistributionItem.DistributionItemId) Then
+                        ElseIf Not Me.IsDistIDCatSubCatIssuedTo(distItemId, CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String)) AndAlso Me.IsCatSubCatUsedElseWhere(CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String), distItemId) Then
                             Me.cboEbtCategory.Enabled = True
                             Me.cboEbtSubcategory.Enabled = True
                             Me.lblEbtCat.Enabled = True
@@ -802,7 +804,7 @@ Partial Public Class frmUpdateFoodDistributionItem
                             ' selection.
                             Me.mAvailSubCats.CatFilter = CType(Me.cboEbtCategory.SelectedValue, String)
                             Me.mAvailSubCats.Fill(Me.cboEbtSubcategory)
-                        ElseIf Me.IsDistIDCatSubCatIssuedTo(mSelectedFoodDistributionItem.DistributionItemId, CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String)) AndAlso Me.IsCatSubCatUsedElseWhere(CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String), mSelectedFoodDistributionItem.DistributionItemId) Then
+                        ElseIf Me.IsDistIDCatSubCatIssuedTo(distItemId, CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String)) AndAlso Me.IsCatSubCatUsedElseWhere(CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String), distItemId) Then
                             MsgBox("Unable to Reactivate Distribution Item: Category/Sub-Category has been issued to and is already in use.", MsgBoxStyle.Exclamation, FormTitle)
                             ' Unchecking re-raises CheckedChanged. The deactivation branch then
                             ' runs and locks the pair, because it is issued to this item.
@@ -828,7 +830,7 @@ Partial Public Class frmUpdateFoodDistributionItem
                         (Not Me.cboEbtSubcategory.SelectedIndex = -1) Then
                         ' On deactivation, a pair issued to this item is kept but locked. Any
                         ' other pair is cleared.
-                        If Me.IsDistIDCatSubCatIssuedTo(mSelectedFoodDistributionItem.DistributionItemId, CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String)) Then
+                        If Me.IsDistIDCatSubCatIssuedTo(distItemId, CType(Me.cboEbtCategory.SelectedValue, String), CType(Me.cboEbtSubcategory.SelectedValue, String)) Then
                             Me.cboEbtCategory.Enabled = False
                             Me.cboEbtSubcategory.Enabled = False
                             Me.lblEbtCat.Enabled = False
