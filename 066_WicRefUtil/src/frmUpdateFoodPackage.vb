@@ -310,6 +310,9 @@ Public Class frmUpdateFoodPackage
             ' entry.
             LoadAgeCategory()
         Catch ex As Exception
+            cboAgeCategory.DataSource = Nothing
+            cboAgeCategory.SelectedIndex = -1
+            Me.HandleException(ex, Me.Text)
         End Try
 
     End Sub
