@@ -141,7 +141,7 @@ Public Class frmUpdateHighRiskVolumeScore
                And umeHighAmount.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw) <> String.Empty _
                AndAlso CInt(umeLowAmount.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw)) > CInt(umeHighAmount.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw)) Then
                 mbrokenRules.Add(Rule.LevelTypeEnum.Error, _
-                    mResourceManager.GetString(10557).Replace("{Control Label}", lblVolumeScore.Text), _
+                    mResourceManager.GetString(10557).Replace("{Control Label}", lblHighAmount.Text), _
                     String.Empty, CStr(umeHighAmount.Tag))
             End If
             ' Raw text of the "99" mask can hold a zero as "0" or "00", so both forms are
@@ -192,6 +192,8 @@ Public Class frmUpdateHighRiskVolumeScore
             If (mFormMode = FormModeTypeEnum.AddMode Or mFormMode = FormModeTypeEnum.EditMode) Then
                 Verify()
 
+                ' In add mode a band replaced on an earlier press is not reused for another key.
+                If mFormMode = FormModeTypeEnum.AddMode Then mSelectedHighRiskVolumeScore = Nothing
                 ' HighRiskVolumeScores must be set before OK is pressed.
                 For x = 0 To mHighRiskVolumeScores.Count - 1
                     ' A band is identified by effective date plus volume score. In edit mode a
@@ -201,27 +203,19 @@ Public Class frmUpdateHighRiskVolumeScore
                             And mHighRiskVolumeScores(x).VolumeScore = umeVolumeScore.Value Then
                         alreadyExists = True
                         If mFormMode = FormModeTypeEnum.AddMode Then
-                            ' Replacing happens in two steps: the existing band is deleted through
-                            ' the service first, then the new one is saved below. Answering No
+                            ' Replacing saves the new amounts onto the existing band, which has
+                            ' the same key, so a failed save leaves it as it was. Answering No
                             ' closes the dialog as cancelled without saving anything.
                             If MsgBox(resourceManager.GetString(10567), _
                                   MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question Or MsgBoxStyle.YesNo, _
                                   Me.Text) = MsgBoxResult.Yes Then
-                                translator.toXML(mHighRiskVolumeScores(x), xmlHighRiskVolumeScore)
-                                ServiceInstance.SystemServices().DeleteHighRiskVolumeScore(xmlHighRiskVolumeScore)
-                                ' Keeps the caller's collection, which is shared through the
-                                ' property, in step with the server delete.
-                                mHighRiskVolumeScores.Remove(mHighRiskVolumeScores(x))
-                                ' Starts a fresh object so the new band carries none of the
-                                ' deleted band's state.
-                                mSelectedHighRiskVolumeScore = New HighRiskVolumeScore
+                                mSelectedHighRiskVolumeScore = mHighRiskVolumeScores(x)
                             Else
                                 DialogResult = DialogResult.Cancel
                                 Exit Sub
                             End If
                         End If
-                        ' Required after Remove, because the indexes past x have shifted and the
-                        ' loop bound is stale.
+                        ' Stops at the first match, since a band key occurs only once.
                         Exit For
                     End If
                 Next x
