@@ -682,7 +682,7 @@ Public Class frmUpdateRiskFactor
 
     Private Sub btnShowHRThreshold_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnEditHRThreshold.Click
         Try
-            Dim frmRiskFactorThreshold As New frmRiskFactorThreshold
+            Using frmRiskFactorThreshold As New frmRiskFactorThreshold
             ' The ID box accepts letters and dots. A code that is not an integer makes this CType
             ' throw, the catch reports it, and the threshold form is not opened.
             frmRiskFactorThreshold.RiskFactorId = CType(SelectedRiskFactorReference.RiskFactorCode, Integer)
@@ -707,6 +707,7 @@ Public Class frmUpdateRiskFactor
             Else
                 MsgBox("No High Risk Threshold Formula(s) Found!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "High Risk Threshold")
             End If
+            End Using
 
         Catch ex As Exception
             HandleException(ex, Me.Text)
