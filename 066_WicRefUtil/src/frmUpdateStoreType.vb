@@ -135,6 +135,8 @@ Public Class frmUpdateStoreType
         Dim StoreTypes As New WIC.Vendor.StoreTypes
         Dim xml As String
         Dim xmlResults As String = String.Empty
+        Dim isAdd As Boolean = mSelectedStoreType Is Nothing
+        Dim originalXml As String = String.Empty
         Try
             'make sure user changed something
             If Not mSelectedStoreType Is Nothing AndAlso (mSelectedStoreType.Description = txtDescription.Text And mSelectedStoreType.VendorTypeCode = cboStoreTypes.SelectedValue) Then
@@ -150,6 +152,8 @@ Public Class frmUpdateStoreType
 
             If mSelectedStoreType Is Nothing Then
                 mSelectedStoreType = New WIC.Vendor.StoreType()
+            Else
+                translator.toXML(mSelectedStoreType, originalXml)
             End If
 
             ' On an add the ID label is never filled, and Val("") gives 0.
@@ -166,6 +170,12 @@ Public Class frmUpdateStoreType
             Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
+            ' Put the object back as it was before this attempt, so a retry sees the original values.
+            If isAdd Then
+                mSelectedStoreType = Nothing
+            ElseIf originalXml.Length > 0 Then
+                translator.fromXML(originalXml, mSelectedStoreType)
+            End If
             'Log this exception and give the user an 'Unexpected Exception' message.
             HandleException(ex, Text)
         End Try
