@@ -156,7 +156,7 @@ Partial Class frmViolationClassification
         Me.txt1stOccurrenceDisqlength.MaxValue = 999
         Me.txt1stOccurrenceDisqlength.MinValue = 0
         Me.txt1stOccurrenceDisqlength.Nullable = True
-        Me.txt1stOccurrenceDisqlength.NullText = CStr(True)
+        Me.txt1stOccurrenceDisqlength.NullText = String.Empty
         Me.txt1stOccurrenceDisqlength.Value = Nothing
         Me.txt1stOccurrenceDisqlength.Name = "txt1stOccurrenceDisqlength"
         Me.txt1stOccurrenceDisqlength.PromptChar = " "c
