@@ -268,6 +268,9 @@ Public Class frmViolationClassification
                                               CType(Me.txtSubsequentPeriod.Tag, String))
 
             ElseIf CType(Me.txtSubsequentPeriod.Text, Double) <= 0 Then
+                mBrokenRules.Add(New DRALENIA.BPDS.Rule(DRALENIA.BPDS.Rule.LevelTypeEnum.Msg, _
+                                                wic.Common.ResourceManager.EditStrings(wic.Common.ResourceManager.EditErrorMessagesTypeEnum.CannotBeNegative).Replace("Quantity", Me.lblSubSequentPeriod.Text), _
+                                                "", CType(Me.txtSubsequentPeriod.Tag, String)))
             End If
             If rb2ndOccurrenceFineAmount.Checked Then
                 If ucc2ndOccurrenceFineAmount.Value Is DBNull.Value Then
