@@ -56,6 +56,7 @@ Public Class frmViolationclassificationItems
 
         'get the maximum row index of the database
         mLastRowFromDatabase = Me.dgvViolationClassificationItems.RowCount - 1
+        mRowsFromDatabase = SetupViolationclassificationIds()
     End Sub
 
     Private Sub frmViolationclassifications_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -148,10 +149,10 @@ Public Class frmViolationclassificationItems
 
         Try
             ' Edit is allowed with UPDATE permission, or with ADD permission when the selected
-            ' row's index is past the last row index seen at load time. AndAlso keeps
+            ' row's classification was not in the grid at load time. AndAlso keeps
             ' SelectedRows(0) from being read when nothing is selected.
             If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.UPDATE, FeatureTypeEnum.VIOLATION_CLASSIFICATION_MAINTENANCE) Or _
-            (Me.dgvViolationClassificationItems.SelectedRows.Count > 0 AndAlso mLastRowFromDatabase < Me.dgvViolationClassificationItems.SelectedRows(0).Index And ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.ADD, FeatureTypeEnum.VIOLATION_CLASSIFICATION_MAINTENANCE)) Then
+            (Me.dgvViolationClassificationItems.SelectedRows.Count > 0 AndAlso Not IsRowFromDatabase(Me.dgvViolationClassificationItems.SelectedRows(0)) And ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.ADD, FeatureTypeEnum.VIOLATION_CLASSIFICATION_MAINTENANCE)) Then
 
                 Dim dlgViolationclassification As frmViolationClassification
 
@@ -207,7 +208,7 @@ Public Class frmViolationclassificationItems
 
     Try
       If ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.UPDATE, FeatureTypeEnum.VIOLATION_CLASSIFICATION_MAINTENANCE) Or _
-      (Me.dgvViolationClassificationItems.SelectedRows.Count > 0 AndAlso mLastRowFromDatabase < Me.dgvViolationClassificationItems.SelectedRows(0).Index And ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.ADD, FeatureTypeEnum.VIOLATION_CLASSIFICATION_MAINTENANCE)) Then
+      (Me.dgvViolationClassificationItems.SelectedRows.Count > 0 AndAlso Not IsRowFromDatabase(Me.dgvViolationClassificationItems.SelectedRows(0)) And ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.ADD, FeatureTypeEnum.VIOLATION_CLASSIFICATION_MAINTENANCE)) Then
 
         If Me.dgvViolationClassificationItems.SelectedRows.Count = 0 Then
           MsgBox("Please select a Violationclassification.")
@@ -220,6 +221,9 @@ Public Class frmViolationclassificationItems
         ' VI 4776 if the selected violation classification with records relevated, then raise the exception,
         Dim dsVtype As dsViolationTypes = New dsViolationTypes
         dsVtype = GetViolationTypes()
+        If dsVtype Is Nothing Then
+          Return
+        End If
         Dim filter As String
 
         ' Quotes in the value are doubled because DataTable.Select uses SQL-like string literals.
@@ -241,6 +245,8 @@ Public Class frmViolationclassificationItems
           For Each selectedRow In Me.dgvViolationClassificationItems.SelectedRows
             ' The last service response is kept so that an exception's caption can include it.
             ServiceResponse = ServiceInstance.VendorServices.DeleteViolationClassification(CType(selectedRow.Cells(ColNames.Violationclassification).Value, String))
+            Dim deleteTranslator As New DataSetTranslator()
+            deleteTranslator.CheckForException(ServiceResponse)
           Next
           'refresh the data grid
           setGridDataSource()
@@ -452,7 +458,7 @@ Public Class frmViolationclassificationItems
   End Function
 
   ''' <summary>
-  ''' On failure the error is shown here and an empty dataset is returned instead of an exception.
+  ''' On failure the error is shown here and Nothing is returned instead of an exception.
   ''' </summary>
   Private Function GetViolationTypes() As dsViolationTypes
 
@@ -470,6 +476,7 @@ Public Class frmViolationclassificationItems
 
     Catch ex As Exception
       HandleException(ex, Me.Text)
+      Return Nothing
     End Try
 
     Return ds
@@ -511,6 +518,18 @@ Public Class frmViolationclassificationItems
     Private MaxID As Integer = 100
     Private mdsViolationclassification As dsViolationClassification
     Private mLastRowFromDatabase As Integer = 0
+    Private mRowsFromDatabase As Collection = New Collection
+
+    Private Function IsRowFromDatabase(ByVal row As DataGridViewRow) As Boolean
+        Dim id As Object
+        Dim rowId As String = Convert.ToString(row.Cells(ColNames.Violationclassification).Value)
+        For Each id In mRowsFromDatabase
+            If CStr(id) = rowId Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
 
     Public Sub New()
         MyBase.New()
