@@ -427,6 +427,7 @@ Public Class frmWholesalers
                         Me.dgWholesaler.SelectRow(intCurrentRow)
                     End If
                 End If
+                frmWhol.Dispose()
             Else
                 MsgBox(ResourceManager.GetString(5109D, "edit", "Wholesaler"), MsgBoxStyle.Exclamation, Me.Text)
             End If
