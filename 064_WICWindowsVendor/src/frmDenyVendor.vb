@@ -78,6 +78,7 @@ Partial Public Class frmDenyVendor
 
                 ' Add Denial Reasons 
                 Dim value As String
+                mDenial.Reasons.Clear()
                 For Each liItem In Me.lstDenialReasons.SelectedItems
                     deniedReason = New WIC.Vendor.DenialReason
                     ' The stored reason is the ExternalID code, while ShowLetter passes the
@@ -309,7 +310,7 @@ Partial Public Class frmDenyVendor
 
             If Not mVendorInfo Is Nothing Then
                 ' Deny a vendor using an occurrence ID; the denial is pending when the vendor status is "N"
-                isPending = (mVendorInfo.Vendor.CurrentStatus = "N")
+                isPending = (mVendorInfo.Vendor IsNot Nothing AndAlso mVendorInfo.Vendor.CurrentStatus = "N")
                 investigateXML = WIC.ServiceAgents.ServiceInstance.VendorServices.SaveDenial(mOccurence.StartDate, ParentId, ParentIsAnEvent, investigateXML, isPending)
                 translator.fromXML(investigateXML, followup)
                 ' mOccurence is replaced with the saved follow-up before ShowLetter, because the
