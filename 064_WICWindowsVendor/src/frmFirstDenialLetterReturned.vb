@@ -332,7 +332,7 @@ Public Class frmFirstDenialLetterReturned
     Private Sub frmFirstDenialLetterReturned_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
         'Search for the enter key to take action and move to the next control
-        If Asc(e.KeyChar) = EnterKey Then
+        If Asc(e.KeyChar) = EnterKey AndAlso Not IsViewOnly Then
             ' KeyPreview is on, so Enter pressed anywhere on the form runs the whole OK path:
             ' verify, save, show the letter. Asc gives an Integer, and VB converts the "13"
             ' constant to compare it.
