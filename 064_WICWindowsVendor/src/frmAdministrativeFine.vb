@@ -138,7 +138,7 @@ Public Class frmAdministrativeFine
     Private Sub frmAdministrativeFine_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is set on the form, so Enter arrives here before the child controls see it.
         ' The string constant is converted and compared numerically with the character code.
-        If Asc(e.KeyChar) = EnterKey Then
+        If Asc(e.KeyChar) = EnterKey AndAlso btnOK.Visible Then
             btnOK_Click(sender, e)
         End If
     End Sub
