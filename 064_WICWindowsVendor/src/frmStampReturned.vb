@@ -155,7 +155,7 @@ Public Class frmStampReturned
 
     Private Sub frmStampReturned_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Character code 13 is Enter; KeyPreview lets the form see it before the focused control.
-        If Asc(e.KeyChar) = EnterKey Then
+        If Asc(e.KeyChar) = EnterKey AndAlso btnOK.Visible Then
             btnOK_Click(sender, e)
         End If
     End Sub
