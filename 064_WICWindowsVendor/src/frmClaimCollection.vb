@@ -156,7 +156,7 @@ Public Class frmClaimCollection
         ' Under Option Strict Off the string "13" converts to the Integer from Asc, so this
         ' matches the Enter character. KeyPreview is on, so the form sees it even when a child
         ' control has focus.
-        If (Asc(e.KeyChar) = EnterKey) Then
+        If (Asc(e.KeyChar) = EnterKey) AndAlso btnOK.Visible Then
             Call Me.btnOK_Click(sender, e)
         End If
     End Sub
