@@ -197,6 +197,32 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal({"83100001"}, read.Checks.Cast(Of ComplianceBuyListCheck)().Select(Function(check) check.SerialNumber))
     End Sub
 
+    ''' <summary>VF2 Educational Buy > Edit (frmEducationalBuy): OK with the buy's own benefit number and a new date saves
+    ''' the new date.</summary>
+    <Fact>
+    Public Sub AnEducationalBuyEditedWithItsOwnBenefitSavesItsNewDate()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO COMPLIANCEBUYFI (COMPLIANCEBUYFIID, COMPLIANCEBUYID, FoodInstrumentId, PROGRAMCODE, DeliverySystemType, SerialNo, EducationalBuy) VALUES (8411, 8411, 8411, '0', 'C', '84100001', 'Y')")
+        Dim request As String = String.Empty, saved As New VendorEvent, read As New EducationalBuy
+        Call New Translator().toXML(New EducationalBuy With {.VendorId = "101", .EducationalBuyDate = Date.Today, .FoodInstrumentID = 84100001, .StaffID = "clinic1", .Cashier = "Ann"}, request)
+        Call New Translator().fromXML(ServiceInstance.VendorServices().SaveEducationalBuyEvent(Date.Today, "Educational Buy", request), saved)
+        Dim info = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        Assert.Equal(0, BoxesClosed(Sub()
+                                        Using window As New WIC.Windows.Vendor.frmEducationalBuy(info)
+                                            window.Occurence = saved
+                                            window.Mode = WIC.Windows.Common.FormModeTypeEnum.Edit
+                                            window.Show()
+                                            CObj(Find(Of Control)(window, "uccBuyDate")).Value = Date.Today.AddDays(-1)
+                                            Find(Of ComboBox)(window, "cboStaffID").SelectedIndex = 0
+                                            Find(Of Button)(window, "btnOK").PerformClick()
+                                        End Using
+                                    End Sub))
+        Call New Translator().fromXML(ServiceInstance.VendorServices().GetEducationalBuy(saved.EventId), read)
+
+        Assert.Equal(Date.Today.AddDays(-1), read.EducationalBuyDate.Date)
+    End Sub
+
     Private Shared Function SaveCall(comments As String, callType As String) As VendorEvent
         Dim request As String = String.Empty, saved As New VendorEvent
         Call New Translator().toXML(New TelephoneCall With {.VendorId = "791", .CallDate = Date.Today, .Comments = comments, .UserID = "clinic1", .Type = callType}, request)
