@@ -28,6 +28,23 @@ Public Class VendorProcedureJobTests
         Assert.Contains("State seal", fields.Tables("VendorLogo").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DESCRIPTION"))))
     End Sub
 
+    ''' <summary>Create New Template (frmCreateNewTemplate): with Select All ticked over the fields offered, one field
+    ''' deselected leaves the others selected.</summary>
+    <Fact>
+    Public Sub DeselectingOneOfAllFieldsOfferedKeepsTheOthersSelected()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        Using window As New WIC.Windows.Vendor.frmCreateNewTemplate(Nothing, "Create New Template")
+            window.Show()
+            Dim available = CType(window.Controls.Find("lstAvailable", True).Single(), System.Windows.Forms.ListBox)
+            CType(window.Controls.Find("chkSelectAllAvailable", True).Single(), System.Windows.Forms.CheckBox).Checked = True
+            available.SetSelected(0, False)
+
+            Assert.Equal(available.Items.Count - 1, available.SelectedIndices.Count)
+            Assert.True(available.Items.Count > 1)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub MonitoringVisitVendorsCarryTheirAreasName()
         Dim central = mServices.NewCentralHelper()
