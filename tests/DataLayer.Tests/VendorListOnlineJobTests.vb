@@ -598,6 +598,36 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(("1 Market Square", "Suite 5"), (opened.GetMailingAddress().Address1, opened.GetMailingAddress().Address2))
     End Sub
 
+    ''' <summary>V12: a corporate parent with a mailing and a bank address opened for edit (frmCorporateParent) offers a
+    ''' physical row in its address grid, to enter that address from.</summary>
+    <Fact>
+    Public Sub ACorporateParentWithMailingAndBankAddressesOffersAPhysicalRow()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        Dim parent = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().SaveCorporateParent(WIC.Common.Utilities.FromObjectToXML(New CorporateParent With {.Name = "Birch Foods Group", .Telephone = "5555550400", .FederalTaxNumber = "990000004"})), GetType(CorporateParent)), CorporateParent)
+        For Each type In {"Mail", "Bank"}
+            Dim address = parent.AddressesAndContacts.Addresses.NewAddressesRow()
+            address.AddressCrossRefID = -1 - parent.AddressesAndContacts.Addresses.Count
+            address.TableName = "CorpPrnt" : address.TableKey = CStr(parent.CorporateParentId) : address.AddressType = type
+            address.Address1 = "2 Birch Lane" : address.City = "Capital City" : address.StateCd = "ZZ" : address.ZIPCode = "990011234"
+            parent.AddressesAndContacts.Addresses.AddAddressesRow(address)
+        Next
+        ServiceInstance.VendorServices().SaveCorporateParent(WIC.Common.Utilities.FromObjectToXML(parent))
+        Dim opened = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetCorporateParent(parent.CorporateParentId), GetType(CorporateParent)), CorporateParent)
+        opened.AddressesAndContacts = CType(WIC.Common.Utilities.FromXMLToObject(ServiceInstance.SystemServices().GetAddressesAndContactsDataSet("CorpPrnt", CStr(parent.CorporateParentId)), opened.AddressesAndContacts.GetType()), WIC.Utilities.dsAddressesAndContacts)
+        Dim types As String() = Nothing
+        Using window As New WIC.Windows.Vendor.frmCorporateParent With {.CorporateParent = opened}, user As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler user.Tick, Sub() System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList().ForEach(Sub(f) f.Close())
+            user.Start()
+            window.ProgramMode = WIC.Windows.Common.FormModeTypeEnum.EditExisting
+            window.Show()
+            Dim grid = CType(window.Controls.Find("dgvAddresses", True).Single(), System.Windows.Forms.DataGridView)
+            types = grid.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().Select(Function(row) CStr(row.Cells("colAddressType").Value).ToUpper()).ToArray()
+        End Using
+
+        Assert.Equal({"BANK", "MAIL", "PHYS"}, types.OrderBy(Function(type) type))
+    End Sub
+
     ''' <summary>V8: Reassess Peer Groups (frmPeerGroupReassessment) suggests for a vendor the peer group whose assessment range
     ''' its sales fall in, and OK moves it there.</summary>
     <Fact>
