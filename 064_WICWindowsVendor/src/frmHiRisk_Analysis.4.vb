@@ -448,6 +448,7 @@ Partial Public Class frmHiRisk_Analysis
 
                 Case MsgBoxResult.Yes
                     btnOK_Click(Nothing, Nothing)
+                    If mFormIsDirty Then e.Cancel = True
 
                 Case MsgBoxResult.Cancel
                     ' Cancel keeps the form open.
