@@ -279,6 +279,33 @@ Public Class VendorListOnlineJobTests
         Assert.Contains(criteria.Cast(Of HighRiskCriteria)(), Function(c) c.Tip = "TOT")
     End Sub
 
+    ''' <summary>V9 High Risk Criteria (064 frmHiRisk_Critera): closed with a Description emptied and Yes to saving, the save
+    ''' stops on the empty Description and the window stays open with the edit.</summary>
+    <Fact>
+    Public Sub ACriteriaCloseWhoseSaveStopsKeepsTheWindowAndTheEdit()
+        ' The message boxes answered as the user does: Yes to saving, OK to the required-entry message.
+        Using user As New System.Windows.Forms.Timer With {.Interval = 200}, criteria As New WIC.Windows.Vendor.frmHiRisk_Critera("") With {.Mode = WIC.Windows.Common.FormModeTypeEnum.Modify}
+            AddHandler user.Tick, Sub()
+                                      For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToArray()
+                                          box.Controls.OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "OK").PerformClick()
+                                      Next
+                                  End Sub
+            user.Start()
+            criteria.Show()
+            Dim grid = CType(criteria.Controls.Find("dgv", True).Single(), System.Windows.Forms.DataGridView)
+            grid.CurrentCell = grid.Rows(0).Cells("Description")
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = ""
+            grid.EndEdit()
+
+            criteria.Close()
+
+            Assert.True(criteria.Visible)
+            Assert.Equal("", Convert.ToString(grid.Rows(0).Cells("Description").Value))
+            user.Stop()
+        End Using
+    End Sub
+
     ''' <summary>
     ''' V12: Maintain Corporate Parents lists each parent with its mailing address (frmCorporateParents reads the table's
     ''' MailingZipCode and the rest by name).
