@@ -306,6 +306,18 @@ Public Class VendorListOnlineJobTests
         End Using
     End Sub
 
+    ''' <summary>V9 High Risk Criteria > a criterion's details (064 frmHiRisk_CriteriaDetails): a criterion whose value mask
+    ''' shows a currency sign before the number keeps its value when its details are opened and OK pressed.</summary>
+    <Fact>
+    Public Sub ACriterionValueShownAfterACurrencySignIsKeptOnOK()
+        Dim criterion As New HighRiskCriteria With {.Tip = "R1", .[Operator] = ">", .Value = 150D, .ValueFormat = "$##0", .Factor = 1D, .SortOrder = 1, .Description = "Redemptions above"}
+        Using details As New WIC.Windows.Vendor.frmHiRisk_CriteriaDetails(criterion, 5)
+            details.Show()
+            CType(details.Controls.Find("btnOK", True).Single(), System.Windows.Forms.Button).PerformClick()
+        End Using
+        Assert.Equal(150D, criterion.Value)
+    End Sub
+
     ''' <summary>
     ''' V12: Maintain Corporate Parents lists each parent with its mailing address (frmCorporateParents reads the table's
     ''' MailingZipCode and the rest by name).
