@@ -599,6 +599,8 @@ skip:
                         ' whether the text really changed.
                         If dgvFIs.CurrentCell.Value IsNot Nothing Then
                             mCurrentCellValue = dgvFIs.CurrentCell.Value.ToString
+                        Else
+                            mCurrentCellValue = String.Empty
                         End If
 
                         ' Removing before adding keeps a single LostFocus handler on the reused
