@@ -68,7 +68,9 @@ Partial Public Class frmInvAud_Entry
             txDgv = CType(e.Control, System.Windows.Forms.TextBox)
 
             If txDgv IsNot Nothing Then
+                RemoveHandler txDgv.KeyPress, AddressOf txDgv_KeyPress
                 AddHandler txDgv.KeyPress, AddressOf txDgv_KeyPress
+                RemoveHandler txDgv.TextChanged, AddressOf txDgv_TextChanged
                 AddHandler txDgv.TextChanged, AddressOf txDgv_TextChanged
 
 
