@@ -308,6 +308,30 @@ Public Class VendorFolderJobTests
         Assert.Equal(1L, CLng(audits))
     End Sub
 
+    ''' <summary>VF3: an inventory audit's invoice item whose comments are cleared and applied with Next Item (064
+    ''' frmInvAud_Invoices) is saved with no comments.</summary>
+    <Fact>
+    Public Sub AnInvoiceItemsCommentsClearedAreSavedCleared()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO InvAuditInvoice (InvAuditID, DistributionItemID, Wholesaler, QtyReceived, UnitPrice, Comments, DateReceived) VALUES (9101, 201, 'Acme Foods', 5, 2.50, 'Late delivery', '2026-01-05')")
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        Dim milk As New Dictionary(Of Long, WIC.FoodInstruments.FoodDistributionItem) From {{201, New WIC.FoodInstruments.FoodDistributionItem With {.DistributionItemId = 201, .Description = "Milk"}}}
+        Using window As New WIC.Windows.Vendor.frmInvAud_Invoices(New InvAudit With {.InvAuditID = 9101, .UseUPC = "N"}, milk, New Dictionary(Of String, WIC.FoodInstruments.UPC), info) With {.FormMode = WIC.Windows.Common.FormModeTypeEnum.Edit}
+            window.Show()
+            ' The user clicks the item's row, clears its comments, then clicks Next Item and OK.
+            Dim grid = CType(window.Controls.Find("dgv", True).Single(), System.Windows.Forms.DataGridView)
+            grid.CurrentCell = grid("Comments", 0)
+            grid.Rows(0).Selected = True
+            GetType(System.Windows.Forms.DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New System.Windows.Forms.DataGridViewCellEventArgs(grid.Columns("Comments").Index, 0)})
+            window.Controls.Find("txtComments", True).Single().Text = ""
+            For Each name In {"btnNext", "btnOK"}
+                CType(window.Controls.Find(name, True).Single(), System.Windows.Forms.Button).PerformClick()
+            Next
+        End Using
+        Assert.Equal("", central.ExecuteScalar("SELECT IFNULL(Comments, '') FROM InvAuditInvoice WHERE InvAuditID = 9101"))
+    End Sub
+
     ''' <summary>Issue 94: a returned compliance buy's Finish asks its meeting's date and time (064 frmComplianceBuyMeeting) into the
     ''' returned compliance buy that the meeting letter reads.</summary>
     <Fact>
