@@ -494,6 +494,29 @@ Public Class VendorFolderJobTests
         Assert.Equal("Dear Ms. Stockton:", "Dear " & letter.Salutation & " " & letter.LastName & ":")
     End Sub
 
+    ''' <summary>VF3: an item's Include box ticked in the inventory audit's item list (064 frmInvAud_Items) and Enter pressed at
+    ''' once, its edit still open, is saved.</summary>
+    <Fact>
+    Public Sub AnAuditItemTickedAndEnterPressedAtOnceIsSaved()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("UPDATE FOODDISTRIBUTIONITEM SET INCLUDEININVENTORYAUDIT = 'N' WHERE DISTRIBUTIONITEMID = 204")
+        Using window As New WIC.Windows.Vendor.frmInvAud_Items(True) With {.UseUPC = False, .FormMode = WIC.Windows.Common.FormModeTypeEnum.Edit},
+              user As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler user.Tick, Sub() System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList().ForEach(Sub(box) box.Close())
+            user.Start()
+            window.Show()
+            Dim grid = CType(window.Controls.Find("dgv", True).Single(), System.Windows.Forms.DataGridView)
+            grid.CurrentCell = grid("IsIncludeInInventoryAudit", grid.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().Single(Function(r) CInt(r.Cells("DistributionItemId").Value) = 204).Index)
+            ' The user ticks the box with the space bar and presses Enter.
+            grid.BeginEdit(True)
+            CType(grid.CurrentCell, System.Windows.Forms.DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+            grid.NotifyCurrentCellDirty(True)
+            GetType(System.Windows.Forms.DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New System.Windows.Forms.KeyEventArgs(System.Windows.Forms.Keys.Enter)})
+        End Using
+        Assert.Equal("Y", central.ExecuteScalar("SELECT INCLUDEININVENTORYAUDIT FROM FOODDISTRIBUTIONITEM WHERE DISTRIBUTIONITEMID = 204"))
+    End Sub
+
     ''' <summary>An inventory audit's UPC list sorted by description (064 frmInvAud_Items.SortUPC, ClassSorter) when a UPC has
     ''' none: it sorts first and the others follow in order.</summary>
     <Fact>
