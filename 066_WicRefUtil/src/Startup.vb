@@ -14,8 +14,8 @@ Public Class Startup
     <STAThread()> _
     Public Shared Sub Main(ByVal args() As String)
         Dim mStaffMemberFactory As New WIC.Security.StaffMemberFactory
-        ' This stays 0 unless LogSystemEntry completes. The Finally block passes it to
-        ' LogSystemExit on every path.
+        ' This stays 0 unless LogSystemEntry completes. The Finally block logs an exit only when
+        ' it is above 0.
         mLogEntryId = 0
 
         Try
@@ -39,8 +39,8 @@ Public Class Startup
                 Next
                 rc = OpenIcon(handle)
                 rc = SetForegroundWindow(handle)
-                ' Exit Try still runs the Finally block, so LogSystemExit is called with the id of
-                ' 0 set above.
+                ' Exit Try still runs the Finally block, which logs no exit for the id of 0 set
+                ' above.
                 Exit Try
             End If
 
@@ -120,7 +120,11 @@ Public Class Startup
             End If
             WIC.Common.Utilities.HandleStartupException(ex, MessageBoxCaption)
         Finally
-            ServiceInstance.SecurityServices.LogSystemExit(mLogEntryId)
+            ' Errors while logging the exit are ignored so that Application.Exit still runs.
+            Try
+                If mLogEntryId > 0 Then ServiceInstance.SecurityServices.LogSystemExit(mLogEntryId)
+            Catch ex As Exception
+            End Try
         End Try
         Application.Exit()
     End Sub
