@@ -253,6 +253,7 @@ Public Class frmMIMETOReportCriteria1
                 cboAgency.DisplayMember = "Name"
                 cboAgency.ValueMember = "AgencyId"
             Else
+                cboAgency.DataSource = Nothing
                 cboAgency.Items.Clear()
             End If
             cboAgency.SelectedIndex = -1
@@ -517,9 +518,6 @@ Public Class frmMIMETOReportCriteria1
         If prevBeginDate = sBeginDate AndAlso prevEndDate = sEndDate Then
             mTS.TraceInformation("Skipping Load, Same Date Values")
             Return
-        Else
-            prevBeginDate = sBeginDate
-            prevEndDate = sEndDate
         End If
         oDataTable = New System.Data.DataTable("DTParms", "nsDTParms")
         oDataTable.Columns.Add("Parameter", GetType(System.String))
@@ -530,6 +528,8 @@ Public Class frmMIMETOReportCriteria1
 
         oDACMAgent = New WIC.ServiceAgents.DataSyncServicesMIMETOAgent(True)
         dsCheckoutMachineList = oDACMAgent.CheckoutMachineList(oDataTable)
+        prevBeginDate = sBeginDate
+        prevEndDate = sEndDate
         mTS.TraceInformation("Found CheckoutMachineList Rows:{0}", dsCheckoutMachineList.Tables(0).Rows.Count)
         lbMachines.Items.Clear()
         For Each oDataRow As System.Data.DataRow In dsCheckoutMachineList.Tables(0).Rows
