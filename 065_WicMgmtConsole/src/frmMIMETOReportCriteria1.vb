@@ -480,7 +480,7 @@ Public Class frmMIMETOReportCriteria1
             ' The To date is pushed to its last tick so a SQL range includes that whole day: 3/15
             ' becomes 3/15 23:59:59.9999999. With no To date, the end of 12/31/2199 stands in as
             ' an open upper bound.
-            Return CDate("12/31/2199").AddDays(1).AddTicks(-1)
+            Return New DateTime(2199, 12, 31).AddDays(1).AddTicks(-1)
         Else
             Return CDate(uccTo.Value.ToShortDateString).AddDays(1).AddTicks(-1) 'to get the datetime to include midnight of toDate
         End If
