@@ -136,6 +136,31 @@ Public Class ReferenceUtilityJobTests
     End Sub
 
     <Fact>
+    Public Sub ASubcategoryAddedWithoutItsShortDescriptionKeepsTheWindowOpenWhenItsSaveOnClosingFails()
+        ' As the category/subcategory window (U1) is closed after a description typed into the new row under 01 Milk,
+        ' Yes answered to saving: the row has no short description, so the save is refused and the edit stays open.
+        Using form As New WicRefUtil.frmCatSubcatMaint()
+            form.Show()
+            Dim grid As System.Windows.Forms.DataGridView = CType(form.GetType().GetProperty("dgvSubcategories", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), System.Windows.Forms.DataGridView)
+            grid.CurrentCell = grid("SubcatDescription", grid.NewRowIndex)
+            grid.CurrentCell.Value = "Milk, lowfat"
+            grid.CurrentCell = grid("SubcatDescription", 0)
+            Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler answer.Tick, Sub()
+                                        For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToList()
+                                            box.DialogResult = System.Windows.Forms.DialogResult.Yes
+                                        Next
+                                    End Sub
+            answer.Start()
+            form.Close()
+            answer.Stop()
+
+            Assert.False(form.IsDisposed)
+            Assert.Equal(1, CType(grid.DataSource, DataView).Table.Select("Flag = 'I'").Length)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AUPCOfTheNationalUPCFileIsAddedToTheAuthorizedUPCs()
         ' As the UPC list's Import National UPC File (U1) reads a file's record and saves it, added to the current UPCs.
         Dim path As String = IO.Path.GetTempFileName()
