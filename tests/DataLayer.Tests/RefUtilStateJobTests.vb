@@ -176,6 +176,21 @@ Public Class RefUtilStateJobTests
     End Sub
 
     <Fact>
+    Public Sub AWaitingListProfilesDateMovedBeforeItsPriorityIsLoweredIsKeptInTheCriteriaToSave()
+        ' As the waiting list profile window's Add (U4): the effective date moved to next month, then the lowest unserved
+        ' priority lowered to 3; the criteria rows shown, which OK saves, take the moved date.
+        Using form As New WicRefUtil.frmUpdateWaitingListProfile With {.FormMode = WIC.Windows.Common.FormModeTypeEnum.Add}
+            form.Show()
+            Dim control = Function(name As String) form.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form)
+            CType(control("uccEffectiveDate"), WIC.Windows.Common.HaloSafe.UltraCalendarCombo).Value = Today.AddMonths(1)
+            CType(control("nudLowestUnservedPriority"), NumericUpDown).Value = 3
+
+            Dim criteria As DataTable = CType(form.GetType().GetField("mSelectedData", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), DataTable)
+            Assert.Equal({Today.AddMonths(1)}, criteria.Rows.Cast(Of DataRow)().Select(Function(row) CDate(row("EffectiveDate"))).Distinct())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnAnswerAddedToAStateQuestionIsKeptUnderIt()
         ' Issue 94: Maintain Question/Answers, a question selected, Add Answer: "Yes, daily", Active, OK (frmManageSurveyAnswer).
         WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
