@@ -44,6 +44,18 @@ Public Class RefUtilStateJobTests
         Assert.Equal("202 12", mServices.NewCentralHelper().ExecuteScalar("SELECT group_concat(DISTRIBUTIONITEMID || ' ' || QUANTITY) FROM ITEMPURCHASESIZE WHERE FOODITEMID = (SELECT FOODITEMID FROM FOODITEM WHERE DESCRIPTION = 'Cereal, back and next box')"))
     End Sub
 
+    <Fact>
+    Public Sub AFoodItemOpenedForEditKeepsItsPurchaseSizes()
+        ' U1 Food Items > Edit on the cereal (102, one purchase size): step 1 shows its category without discarding the size.
+        Dim info As New WIC.FoodInstruments.FoodItemInfo
+        Call New Translator().fromXML(ServiceInstance.FoodInstrumentServices().GetFoodItemInfo(102), info)
+        Using wizard As New WicRefUtil.frmFoodItemWizard(WIC.Windows.Common.FormModeTypeEnum.Edit)
+            wizard.FoodItemInfo = info
+            wizard.Show()
+            Assert.Equal(1, info.ItemPurchaseSizes.Count)
+        End Using
+    End Sub
+
     Private Shared Function WizardStep(wizard As WicRefUtil.frmFoodItemWizard, name As String) As Form
         Return CType(wizard.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(wizard), Form)
     End Function
