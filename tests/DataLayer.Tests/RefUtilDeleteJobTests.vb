@@ -88,6 +88,26 @@ Public Class RefUtilDeleteJobTests
     End Sub
 
     <Fact>
+    Public Sub AFoodItemDeletedStaysAwayWhenLaterMovesAreDiscarded()
+        ' U1 Food Items: test B deleted with Yes, the first two rows swapped with a move, the moves discarded with No.
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO FOODITEM (FOODITEMID, BASEFOODCATEGORYID, DESCRIPTION, ACTIVE, EFFECTIVEDATE, EXPIRATIONDATE, ISPACK, NUMBERINPACK, UNITOFMEASURE, DISTRIBUTIONRULE, CHECKNUMBER, PRORATE, REQUIRESMEDICALRX, ISENHBFONLY, SortOrder) VALUES (901, '1', 'Milk, test A', 'Y', '2020-01-01', '2099-12-31', 'N', 1, 'GAL', 1, 1, 'N', 'N', 'N', 91), (902, '1', 'Milk, test B', 'Y', '2020-01-01', '2099-12-31', 'N', 1, 'GAL', 1, 1, 'N', 'N', 'N', 92)")
+        Try
+            Using form As New WicRefUtil.frmFoodItems()
+                form.Show()
+                Dim grid As DataGridView = CType(Member(form, "dgv"), DataGridView)
+                grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("FoodItemID").Value) = 902).Cells("FoodItemID")
+                Answering(Sub() Run(form, "btnDelete_Click", Nothing, EventArgs.Empty))
+                grid.CurrentCell = grid.Rows(0).Cells("FoodItemID")
+                Run(form, "MoveRow", 1)
+                Answering(Sub() Run(form, "CheckandSaveChanges", ""), DialogResult.No)
+                Assert.DoesNotContain(grid.Rows.Cast(Of DataGridViewRow)(), Function(r) CInt(r.Cells("FoodItemID").Value) = 902)
+            End Using
+        Finally
+            mServices.NewCentralHelper().ExecuteNonQuery("DELETE FROM FOODITEM WHERE FOODITEMID > 900")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TwoBaseFoodCategoryLimitsAddedAreDeletedAndSavedAway()
         ' U1 Base Food Category Limits: Cash value's Pregnant, then Postpartum row, each Delete Row answered Yes; Save.
         mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active) VALUES ('P', '1', 'L', '4', 'N', 11, 0, 11, 11, 11, 11, 1, 1, 'F', 'Y'), ('N', '1', 'L', '4', 'N', 9, 0, 9, 9, 9, 9, 1, 1, 'F', 'Y')")
@@ -124,15 +144,15 @@ Public Class RefUtilDeleteJobTests
         End Try
     End Sub
 
-    ''' <summary>Runs the job, answering Yes to each box it shows; the boxes' texts.</summary>
-    Private Shared Function Answering(ByVal job As Action) As List(Of String)
+    ''' <summary>Runs the job, answering each box it shows (Yes unless told); the boxes' texts.</summary>
+    Private Shared Function Answering(ByVal job As Action, Optional ByVal reply As DialogResult = DialogResult.Yes) As List(Of String)
         Dim shown As New List(Of String)
         Dim answer As New Timer With {.Interval = 100}
         AddHandler answer.Tick, Sub()
                                     For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
                                         Dim text As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                         shown.Add(If(text Is Nothing, box.Text, CStr(text.GetValue(box))))
-                                        box.DialogResult = DialogResult.Yes
+                                        box.DialogResult = reply
                                     Next
                                 End Sub
         answer.Start()
