@@ -144,6 +144,27 @@ Public Class RefUtilDeleteJobTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ABaseFoodCategoryLimitWithFoodItemLimitsIsKeptOnTheDeleteKey()
+        ' U1 Base Food Category Limits: the Delete key on Cash value's Pregnant row, which a food item's own limits use.
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active) VALUES ('P', '1', 'L', '4', 'N', 11, 0, 11, 11, 11, 11, 1, 1, 'F', 'Y')")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO FOODITEM (FOODITEMID, BASEFOODCATEGORYID, DESCRIPTION, ACTIVE, EFFECTIVEDATE, EXPIRATIONDATE, ISPACK, NUMBERINPACK, UNITOFMEASURE, DISTRIBUTIONRULE, CHECKNUMBER, PRORATE, REQUIRESMEDICALRX, ISENHBFONLY, SortOrder) VALUES (903, 'L', 'Cash value, test', 'Y', '2020-01-01', '2099-12-31', 'N', 1, 'DOL', 1, 1, 'N', 'N', 'N', 93)")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO FoodItemLimits (FoodItemID, WICSTATUS, AGECATEGORYID, BREASTFEEDINGAMOUNT, Multiples, MinQty, MaxQty, MaxRX, MaxFPIII, Active) VALUES (903, 'P', '1', '4', 'N', 0, 8, 8, 8, 'Y')")
+        Try
+            Using form As New WicRefUtil.frmFoodItemBaseCatLimits(CType(Nothing, System.Drawing.Icon))
+                form.Show()
+                Dim grid As DataGridView = CType(Member(form, "dgv"), DataGridView)
+                Dim deleting As New DataGridViewRowCancelEventArgs(grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("BASEFOODCATEGORYID")) = "L" AndAlso CStr(CType(r.DataBoundItem, DataRowView)("WICSTATUS")) = "P"))
+                Answering(Sub() Run(form, "dgvBaseFoodCategory_UserDeletingRow", grid, deleting))
+                Assert.True(deleting.Cancel)
+            End Using
+        Finally
+            mServices.NewCentralHelper().ExecuteNonQuery("DELETE FROM FoodItemLimits WHERE FoodItemID = 903")
+            mServices.NewCentralHelper().ExecuteNonQuery("DELETE FROM FOODITEM WHERE FOODITEMID = 903")
+            mServices.NewCentralHelper().ExecuteNonQuery("DELETE FROM BaseFoodCategoryLimits WHERE BASEFOODCATEGORYID = 'L'")
+        End Try
+    End Sub
+
     ''' <summary>Runs the job, answering each box it shows (Yes unless told); the boxes' texts.</summary>
     Private Shared Function Answering(ByVal job As Action, Optional ByVal reply As DialogResult = DialogResult.Yes) As List(Of String)
         Dim shown As New List(Of String)
