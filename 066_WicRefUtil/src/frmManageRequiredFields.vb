@@ -198,9 +198,8 @@ Public Class frmManageRequiredFields
             strXml = WIC.ServiceAgents.ServiceInstance.SystemServices().SaveRequiredFields(strXml)
 
         Catch ex As Exception
-            ' Errors are handled here and not rethrown, so the OK button's Close runs whether or
-            ' not the save succeeded.
-            Me.HandleException(ex, Me.Text())
+            ' Rethrown, so the caller shows the error and OK does not close the form.
+            Throw
         Finally
             Me.Cursor = Cursors.Default
         End Try
