@@ -214,9 +214,10 @@ Partial Public Class frmFoodItemBaseCatLimits
                     Select Case MsgBox("Do you want to save your changes?", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, Text)
                         Case MsgBoxResult.Yes
                             Cursor = Cursors.WaitCursor
-                            ' btnSave_Click handles its own exceptions, so a failed save is
-                            ' reported but does not cancel the close.
+                            ' btnSave_Click reports a failed save; the changes it leaves keep the
+                            ' form open.
                             btnSave_Click(Nothing, Nothing)
+                            e.Cancel = mDS.BASEFOODCATEGORYLIMITS.GetChanges IsNot Nothing
                         Case MsgBoxResult.Cancel
                             e.Cancel = True
                         Case Else
