@@ -243,4 +243,28 @@ Public Class RefUtilStateJobTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MonitoringAreasClosedWithADescriptionClearedStayOpenWhenSavingIsRefused()
+        ' U5 Monitoring Areas: an area's description cleared, the window closed and Yes answered to saving; the check refuses it.
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO MONITORAREA (MONITORAREAID, DESCRIPTION, SORTVALUE, ACTIVE) VALUES ('91', 'Dairy case', 91, 'Y')")
+        Using areas As New WicRefUtil.frmMonitoringAreas(Nothing, WIC.Security.AccessLevelTypeEnum.Master)
+            areas.Show()
+            Dim grid As DataGridView = CType(areas.Controls.Find("dgv", True).Single(), DataGridView)
+            CType(grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Description").Value) = "Dairy case").DataBoundItem, DataRowView).Row("Description") = ""
+            Dim answer As New Timer With {.Interval = 100}
+            AddHandler answer.Tick, Sub()
+                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                            box.DialogResult = DialogResult.Yes
+                                        Next
+                                    End Sub
+            answer.Start()
+            areas.DialogResult = DialogResult.Cancel
+            areas.Close()
+            answer.Stop()
+            Assert.True(areas.Visible)
+        End Using
+    End Sub
+
 End Class
