@@ -267,4 +267,31 @@ Public Class RefUtilStateJobTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ANotificationContactIsNotDeletedWhenTheDeleteColumnsHeaderIsClicked()
+        ' U5 EBT Notification: with Pat Lee's row current, the Delete column's header is clicked; no delete is asked, the row stays.
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO EBTNOTIFICATION (NOTIFICATIONID, FIRSTNAME, LASTNAME, EMAIL) VALUES (91, 'Pat', 'Lee', 'pat.lee@example.org')")
+        Using notification As New WicRefUtil.frmNotification()
+            notification.Show()
+            Dim grid As DataGridView = CType(notification.Controls.Find("dgvNotification", True).Single(), DataGridView)
+            Dim pat As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("FirstName").Value) = "Pat")
+            grid.CurrentCell = pat.Cells("FirstName")
+            Dim shown As New List(Of String)
+            Dim answer As New Timer With {.Interval = 100}
+            AddHandler answer.Tick, Sub()
+                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                            shown.Add(box.Text)
+                                            box.DialogResult = DialogResult.Yes
+                                        Next
+                                    End Sub
+            answer.Start()
+            GetType(WicRefUtil.frmNotification).GetMethod("dgvNotification_CellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(notification, {grid, New DataGridViewCellEventArgs(grid.Columns("Delete").Index, -1)})
+            answer.Stop()
+            Assert.Empty(shown)
+            Assert.True(pat.Visible)
+        End Using
+    End Sub
+
 End Class
