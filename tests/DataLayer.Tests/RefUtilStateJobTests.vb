@@ -147,6 +147,24 @@ Public Class RefUtilStateJobTests
     End Sub
 
     <Fact>
+    Public Sub AnAgeCategoryInMonthsIsSavedAgainWithItsMonths()
+        ' Food Prescription Age Categories > Edit: a category of 18 to 23 months opened and OK pressed as it stands.
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO AGECATEGORY (AGECATEGORYID, WICSTATUS, DESCRIPTION, AGEMETHOD, MINAGE, MAXAGE, SORTVALUE, ACTIVE) VALUES ('7', 'C', 'Child 18-23 months', 'M', 18, 23, 7, 'Y')")
+        Dim categories As New WIC.Common.AgeCategories
+        Call New Translator().fromXML(ServiceInstance.ParticipantServices().GetAgeCategories(), CType(categories, DRALENIA.BPDS.BusinessObjectCollection))
+        Using form As New WicRefUtil.frmUpdateAgeCategory With {.FormMode = WIC.Windows.Common.FormModeTypeEnum.Update,
+                .SelectedAgeCategory = categories.Cast(Of WIC.Common.AgeCategory)().Single(Function(c) c.AgeCategoryId = "7" AndAlso c.WicStatusCode = "C")},
+              boxes As New Timer With {.Interval = 300}
+            AddHandler boxes.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+            boxes.Start()
+            form.Show()
+            CType(form.Controls.Find("btnOK", True).Single(), Button).PerformClick()
+        End Using
+        Assert.Equal("M 18 23", central.ExecuteScalar("SELECT AGEMETHOD || ' ' || MINAGE || ' ' || MAXAGE FROM AGECATEGORY WHERE AGECATEGORYID = '7' AND WICSTATUS = 'C'"))
+    End Sub
+
+    <Fact>
     Public Sub AMARCalculationMethodChangedIsSaved()
         ' V8 MAR Calculation Method: the cereal UPC's method changed (flag U) and saved, as the window sends the data set.
         Dim methods As New WIC.FoodInstruments.dsEBTMARCalculationMethod
