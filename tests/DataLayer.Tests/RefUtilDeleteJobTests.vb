@@ -108,6 +108,24 @@ Public Class RefUtilDeleteJobTests
     End Sub
 
     <Fact>
+    Public Sub AUPCDeletedAfterASearchWithNothingEnteredLeavesTheList()
+        ' U1 UPC List: Search with no criteria, then a UPC selected and deleted with Yes.
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO EbtAuthorizedUpc (UPCCD, STATECD, UPCDESCRIPTION) VALUES ('11110000941', 'ZZ', 'Juice, test')")
+        Dim shown As New List(Of String)
+        Using form As New WicRefUtil.frmUPCs()
+            form.Show()
+            Run(form, "btnSearch_Click", Nothing, EventArgs.Empty)
+            Dim grid As DataGridView = CType(Member(form, "dgvFoodItems"), DataGridView)
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("UpcDescription").Value) = "Juice, test").Cells("UpcDescription")
+            shown.AddRange(Answering(Sub() Run(form, "btnDelete_Click", Nothing, EventArgs.Empty)))
+            Assert.DoesNotContain(grid.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("UpcDescription").Value) = "Juice, test")
+        End Using
+        Assert.Single(shown)
+        Assert.Equal(0, CInt(central.ExecuteScalar("SELECT COUNT(*) FROM EbtAuthorizedUpc WHERE UPCCD = '11110000941'")))
+    End Sub
+
+    <Fact>
     Public Sub TwoBaseFoodCategoryLimitsAddedAreDeletedAndSavedAway()
         ' U1 Base Food Category Limits: Cash value's Pregnant, then Postpartum row, each Delete Row answered Yes; Save.
         mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO BaseFoodCategoryLimits (WICSTATUS, AGECATEGORYID, BASEFOODCATEGORYID, BREASTFEEDINGAMOUNT, Multiples, InitialQty, MinQty, MaxQty, MaxRX, MaxFPIII, MaxQtyOnCheck, IncrementQty, RetailPkgQty, Distribution, Active) VALUES ('P', '1', 'L', '4', 'N', 11, 0, 11, 11, 11, 11, 1, 1, 'F', 'Y'), ('N', '1', 'L', '4', 'N', 9, 0, 9, 9, 9, 9, 1, 1, 'F', 'Y')")
