@@ -165,6 +165,25 @@ Public Class RefUtilStateJobTests
     End Sub
 
     <Fact>
+    Public Sub AFoodDistributionItemsEBTUnitConversionLeftEmptyIsSavedAsOne()
+        ' U1 Food Distribution Items > Edit (EBT): the cereal box's EBT unit conversion emptied, then OK.
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("UPDATE FOODDISTRIBUTIONITEM SET EBTCATSUBCATUNITCONVERSION = 2 WHERE DISTRIBUTIONITEMID = 202")
+        Dim items As New WIC.FoodInstruments.FoodDistributionItems
+        Call New Translator().fromXML(ServiceInstance.FoodInstrumentServices().GetFoodDistributionItems(), CType(items, DRALENIA.BPDS.BusinessObjectCollection))
+        Using form As New WicRefUtil.frmUpdateFoodDistributionItem With {.FormMode = WIC.Windows.Common.FormModeTypeEnum.Edit, .IsEBTEnabled = True,
+                .SelectedFoodDistributionItem = items.Cast(Of WIC.FoodInstruments.FoodDistributionItem)().Single(Function(i) i.DistributionItemId = 202)},
+              boxes As New Timer With {.Interval = 300}
+            AddHandler boxes.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+            boxes.Start()
+            form.Show()
+            form.Controls.Find("umeEBTUnitConv", True).Single().Text = ""
+            CType(form.Controls.Find("btnOK", True).Single(), Button).PerformClick()
+        End Using
+        Assert.Equal(1D, CDec(central.ExecuteScalar("SELECT EBTCATSUBCATUNITCONVERSION FROM FOODDISTRIBUTIONITEM WHERE DISTRIBUTIONITEMID = 202")))
+    End Sub
+
+    <Fact>
     Public Sub AMARCalculationMethodChangedIsSaved()
         ' V8 MAR Calculation Method: the cereal UPC's method changed (flag U) and saved, as the window sends the data set.
         Dim methods As New WIC.FoodInstruments.dsEBTMARCalculationMethod
