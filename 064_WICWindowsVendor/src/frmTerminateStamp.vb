@@ -75,7 +75,7 @@ Public Class frmTerminateStamp
             End If
 
             ' In view mode Cancel is hidden, so Escape is redirected to Close.
-            If btnClose.Enabled And btnClose.Visible Then Me.CancelButton = btnClose
+            If btnClose.Enabled And mFormMode <> FormModeTypeEnum.Create Then Me.CancelButton = btnClose
         Catch ex As Exception
             Throw (ex)
         End Try
