@@ -192,7 +192,7 @@ Public Class frmSecondDenialLetterReturned
             End If
 
             ' In view-only mode Cancel is hidden, so Escape is moved to Close.
-            If btnClose.Enabled And btnClose.Visible Then Me.CancelButton = btnClose
+            If btnClose.Enabled And IsViewOnly Then Me.CancelButton = btnClose
         Catch exp As Exception
             Me.HandleException(exp, Me.Text)
         Finally
