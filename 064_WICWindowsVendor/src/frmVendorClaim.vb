@@ -94,7 +94,7 @@ Public Class frmVendorClaim
     Private Sub frmVendorClaim_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is set in the designer, so the form sees Enter before the focused control
         ' does. The string constant is converted and compared with the character code.
-        If Asc(e.KeyChar) = EnterKey Then
+        If Asc(e.KeyChar) = EnterKey AndAlso btnOK.Visible Then
             btnOK_Click(sender, e)
         End If
     End Sub
