@@ -579,7 +579,7 @@ skip:
                 e.Handled = True
             End If
         Catch ex As Exception
-            CType(ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, ParentForm.Text)
+            HandleException(ex, Me.Text)
         End Try
     End Sub
     Private Sub dgvFIs_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvFIs.EditingControlShowing
