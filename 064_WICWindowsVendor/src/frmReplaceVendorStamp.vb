@@ -416,8 +416,8 @@ Public Class frmReplaceVendorStamp
 
     Private Sub frmReplaceVendorStamp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview is on, so an Enter pressed in any child control arrives here. The string
-        ' constant is compared to the character code after conversion.
-        If Asc(e.KeyChar) = EnterKey Then
+        ' constant is compared to the character code after conversion. Read mode hides OK.
+        If Asc(e.KeyChar) = EnterKey AndAlso btnOK.Visible Then
             btnOK_Click(sender, e)
         End If
     End Sub
