@@ -132,7 +132,7 @@ Public Class frmReplaceVendorStamp
             End If
             ' Only in Read mode is Close visible, so Escape then closes through Close instead of
             ' the hidden Cancel.
-            If btnClose.Enabled And btnClose.Visible Then
+            If btnClose.Enabled And mFormMode = FormModeTypeEnum.Read Then
                 CancelButton = btnClose
             End If
         Catch ex As Exception
