@@ -949,7 +949,6 @@ Public Class frmSendLetters
                     AddHandler mergeEngine.ExceptionOccured, AddressOf Me.ExceptionOccured
                     mergeEngine.Merge(report)
                     mergeEngine = Nothing
-                Catch COMex As System.Runtime.InteropServices.COMException
                 Catch ex As Exception
                     ' A failure on one report is handled here, and the loop moves on to the
                     ' next report.
