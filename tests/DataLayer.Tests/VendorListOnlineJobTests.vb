@@ -517,6 +517,18 @@ Public Class VendorListOnlineJobTests
         Assert.Empty(large.PeerGroupVariableValue)
     End Sub
 
+    ''' <summary>V8: Scanners checked in a peer group's assessment options (frmPeerGroupAssessmentOptions) with neither
+    ''' answer chosen defaults to No (it chose Yes).</summary>
+    <Fact>
+    Public Sub ScannersCheckedWithNoAnswerDefaultsToNo()
+        Using form As New WIC.Windows.Vendor.frmPeerGroupAssessmentOptions With {.PeerGroup = 1, .PeerGroupName = "Large stores"}
+            form.Show()
+            CType(form.Controls.Find("chkScanners", True).Single(), System.Windows.Forms.CheckBox).Checked = True
+
+            Assert.True(CType(form.Controls.Find("radScannerNo", True).Single(), System.Windows.Forms.RadioButton).Checked)
+        End Using
+    End Sub
+
     ''' <summary>V8: Manage UPC MAR (frmMARManagement) saves new calculation settings over the defaults, which stay to reset to.</summary>
     <Fact>
     Public Sub NewMarSettingsAreSavedOverTheDefaults()
