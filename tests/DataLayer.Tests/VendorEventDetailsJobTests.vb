@@ -143,6 +143,41 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal(2, rows)
     End Sub
 
+    ''' <summary>VF2 Violation Found > OK with the sanction points left blank (064 frmViolation): the violation is saved (it
+    ''' stopped on a format error).</summary>
+    <Fact>
+    Public Sub AViolationWithBlankPointsIsSaved()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS) VALUES ('798', 'Oak Market', '3')")
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (7981, '798', '2026-12-01', 11)")
+        Dim shown As New List(Of String)
+        Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToList()
+                                        shown.Add(box.Text)
+                                        box.DialogResult = System.Windows.Forms.DialogResult.OK
+                                    Next
+                                End Sub
+        answer.Start()
+        Using form As New WIC.Windows.Vendor.frmViolation(Nothing)
+            form.Occurence = New FollowupActivity With {.VendorId = "798", .StartDate = Date.Today, .ParentID = 7981, .ParentIsAnEvent = True}
+            form.Mode = WIC.Windows.Common.FormModeTypeEnum.Add
+            form.Show()
+            CObj(form.Controls.Find("uccDateOccurred", True).Single()).Value = Date.Today
+            CObj(form.Controls.Find("uccDateIdentified", True).Single()).Value = Date.Today
+            CType(form.Controls.Find("cboViolationType", True).Single(), System.Windows.Forms.ComboBox).SelectedIndex = 0
+            CType(form.Controls.Find("cboStaffMember", True).Single(), System.Windows.Forms.ComboBox).SelectedIndex = 0
+            form.Controls.Find("txtSourceOfViolation", True).Single().Text = "Compliance buy"
+            form.Controls.Find("txtNumberOfPoints", True).Single().Text = ""
+            form.GetType().GetMethod("btnOK_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form, New Object() {Nothing, EventArgs.Empty})
+        End Using
+        answer.Stop()
+
+        Assert.Empty(shown)
+        Assert.Equal(1L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VIOLATION WHERE VENDORID = '798'")))
+    End Sub
+
     ''' <summary>VF2 Waiting List on an applicant (ctlEvents): the follow-up keeps the prior status, the vendor is put on the Waiting List; Delete puts it back.</summary>
     <Fact>
     Public Sub AWaitingListKeepsTheApplicantsPriorStatus()
