@@ -240,7 +240,7 @@ Public Class frmSignaturePageReturned
             End If
             ' Esc triggers CancelButton. In View mode Cancel is hidden, so Esc is redirected to
             ' Close.
-            If btnClose.Enabled And btnClose.Visible Then
+            If btnClose.Enabled And Me.mWizardMode = FormModeTypeEnum.View Then
                 CancelButton = btnClose
             End If
         Catch ex As Exception
