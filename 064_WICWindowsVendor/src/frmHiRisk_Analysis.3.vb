@@ -77,13 +77,7 @@ Partial Public Class frmHiRisk_Analysis
             Else
 
                 ' With a preloaded vendor every filter and the save, random and export actions
-                ' are locked. Only the saved dates are set here; the date controls are left as they are.
-                aTranslator = New Translator
-                pc = New ProcessControl
-                aTranslator.fromXML(ServiceAgents.ServiceInstance.SystemServices.GetProcessControlInfo, pc)
-                mSvStartDate = pc.FederalCurrentYearStartDate.AddYears(-1)
-                mSvEndDate = pc.FederalCurrentYearStopDate.AddYears(-1)
-
+                ' are locked, and the saved dates are never set.
                 cbArea.Enabled = False
                 cbPeerGroups.Enabled = False
                 cbVendor.Enabled = False

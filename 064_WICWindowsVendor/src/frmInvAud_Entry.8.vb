@@ -613,12 +613,6 @@ skip:
                         AddHandler Me.dgvFIs.EditingControlShowing, AddressOf dgvFIs_EditingControlShowing
                     End If
                 End If
-            Case Else
-                Dim txOther As TextBox = TryCast(e.Control, TextBox)
-                If txOther IsNot Nothing Then
-                    RemoveHandler txOther.KeyPress, AddressOf tx_KeyPress
-                    RemoveHandler txOther.TextChanged, AddressOf tx_TextChanged
-                End If
         End Select
     End Sub
 

@@ -167,7 +167,6 @@ Public Class frmAddCategory
             SaveCategory()
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
-            Me.DialogResult = System.Windows.Forms.DialogResult.None
             HandleException(ex, Text)
         End Try
     End Sub
