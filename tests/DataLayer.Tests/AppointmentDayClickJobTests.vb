@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue 61, P4 Schedule Appointment (005 frmAppointmentScheduling): a day clicked in the household's calendar becomes the
+''' P4 Schedule Appointment (005 frmAppointmentScheduling): a day clicked in the household's calendar becomes the
 ''' active day and its slots load; the Click raised at the button's release (umvAppointmentCalendar_Click, which reloads the
 ''' months shown) keeps it.
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports WIC.Windows.FoodInstruments
 
 ''' <summary>
-''' F2/F5 (issue 60), offline at the Central Clinic: a breastfeeding woman's food limits go by her infants' highest
+''' F2/F5, offline at the Central Clinic: a breastfeeding woman's food limits go by her infants' highest
 ''' breastfeeding amount (055 Participant.GetFoodLimitBFAmount: '2' with a partially breastfed infant, '4' before an
 ''' infant is recorded); with no limits for those amounts her default package's milk and cereal were cut to 0.
 ''' </summary>

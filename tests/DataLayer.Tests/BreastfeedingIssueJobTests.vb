@@ -1,7 +1,7 @@
 Imports WIC.ServiceAgents
 
 ''' <summary>
-''' F2/F5 (issue 60), offline at the Central Clinic: a breastfeeding woman certified (045 frmCertifyApplicant clears her
+''' F2/F5, offline at the Central Clinic: a breastfeeding woman certified (045 frmCertifyApplicant clears her
 ''' pending certification) is issued benefits with her partially breastfed infant's amount (050
 ''' FoodInstrumentsManager.GetLinkedInfantsBreastfeedingAmount reads her current certification when none is pending);
 ''' her cleared pending certification was stored as 0, not as no certification, and her sets said '4'.

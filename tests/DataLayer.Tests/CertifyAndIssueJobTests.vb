@@ -279,7 +279,7 @@ Public Class IssueBenefitsJobTests
     End Sub
 
     ''' <summary>P5 Work with On-site Group > Issue Benefits (009 CheckProcess, dialog mode) for two households with no
-    ''' certification: each member is named and told why (issue 78: "Message BC10454 is not available.").</summary>
+    ''' certification: each member is named and told why (not "Message BC10454 is not available.").</summary>
     <Fact>
     Public Sub OnSiteIssueTellsEachUncertifiedMemberByNameThatTheyAreNotCertified()
         AddHousehold("10000781") : AddMember("20000781", "10000781", "Nora", Today.AddYears(-30), "P")

@@ -25,7 +25,7 @@ Public Class EBTFoodAdjustmentJobTests
     End Sub
 
     ''' <summary>
-    ''' Issue 60 F7: Change a food already issued > Milk, the replacement "Milk, half gallon" > Send EBT Data takes the half
+    ''' F7: Change a food already issued > Milk, the replacement "Milk, half gallon" > Send EBT Data takes the half
     ''' gallon with its purchase size (it answered "Unable to load Item Purchase Size.").
     ''' </summary>
     <Fact>

@@ -9,7 +9,7 @@ Public Class EditFoodItemReasonsJobTests
     End Sub
 
     ''' <summary>
-    ''' F1 (issue 53): a pregnant woman's milk goes above her package's 4 gallons only by a special prescription, which the
+    ''' F1: a pregnant woman's milk goes above her package's 4 gallons only by a special prescription, which the
     ''' window asks for; the reasons given for it are listed in the window's reasons list.
     ''' </summary>
     <Fact>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 50, 062 Food Adjustment Wizard at the online North Clinic: after an EBT issuance the household's remaining
+''' 062 Food Adjustment Wizard at the online North Clinic: after an EBT issuance the household's remaining
 ''' benefits (the processor's account balance, which the wizard's change page takes as the most that can be changed) are
 ''' the benefits issued, read through the web services stand-in as the wizard reads them.
 ''' </summary>

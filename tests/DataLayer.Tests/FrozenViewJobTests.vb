@@ -1,7 +1,7 @@
 Imports WIC.ServiceAgents
 
 ''' <summary>
-''' The lists read through the views db/referencedata.sql once filled with a fixed copy (issue 65): what the windows
+''' The lists read through the views db/referencedata.sql once filled with a fixed copy: what the windows
 ''' write to the base tables shows, offline at the Central Clinic's database.
 ''' </summary>
 Public Class FrozenViewJobTests

@@ -1,7 +1,7 @@
 Imports System.Data
 
 ''' <summary>
-''' Issues 55/51: the Group Class Roster (005 frmGenerateClassRoster) lists the clinic's classes of a day over
+''' The Group Class Roster (005 frmGenerateClassRoster) lists the clinic's classes of a day over
 ''' V_GROUPCLASS_ROSTER and prints the chosen class's enrolled participants from uspReportGetClassEnrollmentData.
 ''' </summary>
 Public Class GroupClassRosterJobTests
@@ -32,7 +32,7 @@ Public Class GroupClassRosterJobTests
     End Sub
 
     ''' <summary>P8 Group Class Roster, OK on a day with no class (today): the window says so and stays open for another day
-    ''' (issue 61's walk: Mono closed it as OK's own DialogResult was set, before btnOk_Click's reset to None).</summary>
+    ''' (Mono closed it as OK's own DialogResult was set, before btnOk_Click's reset to None).</summary>
     <Fact>
     Public Sub OkOnADayWithNoClassSaysSoAndKeepsTheRosterOpen()
         Dim told As Integer, stillOpen As Boolean
@@ -56,8 +56,8 @@ Public Class GroupClassRosterJobTests
         Assert.True(stillOpen)
     End Sub
 
-    ''' <summary>P8 after a month arrow: the day Mono's selection was carried to with the months, clicked, lists its class (issue 61's
-    ''' walk: the list stayed on the day active before the arrow, as the click did not change the selection).</summary>
+    ''' <summary>P8 after a month arrow: the day Mono's selection was carried to with the months, clicked, lists its class (on
+    ''' the walk the list stayed on the day active before the arrow, as the click did not change the selection).</summary>
     <Fact>
     Public Sub ADayClickedAfterAMonthArrowListsItsClass()
         Using roster As New WIC.Windows.Calendar.frmGenerateClassRoster With {.AgencyId = "010"}

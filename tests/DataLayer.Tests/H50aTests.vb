@@ -1,7 +1,7 @@
 Imports WIC.ServiceAgents
 
 ''' <summary>
-''' h50a the state office report list (issue 50) walked on screen: Participation Processing Statistics at a clinic and
+''' The state office report list walked on screen: Participation Processing Statistics at a clinic and
 ''' Redeemed Participation High Risk Priority Goal's estimated eligibles, asked of the web services stand-in as the window
 ''' asks them, on the rows the month end writes.
 ''' </summary>
@@ -52,7 +52,7 @@ Public Class H50aReportListTests
 End Class
 
 ''' <summary>
-''' h50a Referrals from WIC to Outside Agencies (the state office report list): V_REFRRAL, which 055 GetReferrals searches,
+''' Referrals from WIC to Outside Agencies (the state office report list): V_REFRRAL, which 055 GetReferrals searches,
 ''' lists each program of the referral contacts the folder's Referrals tab saves, at the contact's agency and clinic.
 ''' </summary>
 Public Class H50aReferralReportTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 50 (h50b): jobs walked at the state office and the online North Clinic, through the web services stand-in as
+''' Jobs walked at the state office and the online North Clinic, through the web services stand-in as
 ''' their windows ask.
 ''' </summary>
 Public Class H50bTests
@@ -70,7 +70,7 @@ Public Class H50bTests
     End Sub
 
     ''' <summary>
-    ''' VF1 (h95e): the shipped vendor addresses hold their ZIP as the address manager writes it, nine digits, which
+    ''' VF1: the shipped vendor addresses hold their ZIP as the address manager writes it, nine digits, which
     ''' its ZIP box (061 ZipControl) takes unchanged at OK (a five-digit 99002 was refused: 'The ZIP must have 5 or 9 digits').
     ''' </summary>
     <Fact>
@@ -84,7 +84,7 @@ Public Class H50bTests
     End Sub
 
     ''' <summary>
-    ''' VF1 (h95e): the owner's phone (064 frmOwnerInfo: mask 999-999-9999, DataMode Raw, bound by Text) gives its digits
+    ''' VF1: the owner's phone (064 frmOwnerInfo: mask 999-999-9999, DataMode Raw, bound by Text) gives its digits
     ''' to the contact row (it gave "555-555-0219", cut to "555-555-02" by the ten-character column).
     ''' </summary>
     <Fact>
@@ -100,7 +100,7 @@ Public Class H50bTests
     End Sub
 
     ''' <summary>
-    ''' VF1 (h95e): a vendor's mailing address (061 ctlAddressManager), Same as Physical ticked, shows the physical address
+    ''' VF1: a vendor's mailing address (061 ctlAddressManager), Same as Physical ticked, shows the physical address
     ''' (it showed nothing); unticked, it is saved as an address of its own (it was saved over the physical address).
     ''' </summary>
     <Fact>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 50, the state office report list on data with rows: Monthly Termination (Detail) reads V_MONTHLY_TERMINATION_DETAIL
+''' The state office report list on data with rows: Monthly Termination (Detail) reads V_MONTHLY_TERMINATION_DETAIL
 ''' and Nutrition Education Contacts V_NUTRITION_CONTACTS (044 CaseLoadManager), views over the certifications and the
 ''' education contacts.
 ''' </summary>

@@ -3,7 +3,7 @@ Imports WIC.ServiceAgents
 Imports WIC.Shared.Security
 
 ''' <summary>
-''' Issue 55, the participant/clinic side's procedures: P6 printing the waiting list's queued activation notices
+''' The participant/clinic side's procedures: P6 printing the waiting list's queued activation notices
 ''' (uspSaveMembers), F1's peer counselor referral (uspPeerCounselorReferralItemsSave) and a nutrition assessment
 ''' contact's Copy Answer (uspNutritionAssessmentGetPreviousAnswers), P12's receipt confirmation of a batch-issued set
 ''' (uspUpdateBatchIssueDetail) and F5's EBT issuance tying its issuance numbers to the saved sets

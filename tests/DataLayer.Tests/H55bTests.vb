@@ -1,7 +1,7 @@
 Imports WIC.ServiceAgents
 
 ''' <summary>
-''' The state office's reference jobs over the procedures of issue 55 that h55b wrote, through the web services: WicRefUtil
+''' The state office's reference jobs over their procedures, through the web services: WicRefUtil
 ''' Monitoring Resources (U5) and Risk Factors' high risk threshold (U2), the survey questions' in-use check (WicRefUtil
 ''' State Use Questions, WicSystemAdmin Local Use Questions), WicSystemAdmin Programs' change of a program's level (Y2).
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports WIC.ServiceAgents
 
 ''' <summary>
-''' Vendor jobs over the objects of issue 55, online as VendorList and VendorFolder run them: the Cost Containment
+''' Vendor jobs over their database objects, online as VendorList and VendorFolder run them: the Cost Containment
 ''' follow-up (064 frmCostContainmentVerification: v_CostContainmentFoodItems, then the decision's price counts in
 ''' CostContainment) and the High Risk Analysis of the criteria ticked Auto Assign (064 frmHiRisk_Analysis:
 ''' sp_Vendor_GetRiskFactors).

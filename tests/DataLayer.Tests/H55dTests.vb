@@ -1,7 +1,7 @@
 Imports WIC.ServiceAgents
 
 ''' <summary>
-''' Issue 55, F2 certification guided script: the Demographics step (045 frmCertificationStep, 062 ctlDemographics)
+''' F2 certification guided script: the Demographics step (045 frmCertificationStep, 062 ctlDemographics)
 ''' hands the category chosen back to the member, so a change from Pregnant to Breastfeeding is seen as a category change.
 ''' </summary>
 Public Class H55dTests

@@ -2,7 +2,7 @@ Imports WIC.Participant
 Imports WIC.ServiceAgents
 
 ''' <summary>
-''' Issue 55, F1 Nutrition Assessment tab: a pregnant woman's new contact (as 062 frmInterviewAgencyContact loads it) is
+''' F1 Nutrition Assessment tab: a pregnant woman's new contact (as 062 frmInterviewAgencyContact loads it) is
 ''' asked the shipped state assessment's two questions, the short answer first.
 ''' </summary>
 Public Class H55eTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' P8 the state office report list (issue 55, entries A to L): Generate Dual Participation File (CaseLoadManager's query
+''' P8 the state office report list (entries A to L): Generate Dual Participation File (CaseLoadManager's query
 ''' text from V_DUAL_PARTICIPATION) Breast Pump Issuance to Breastfeeding Counselors (V_Inventory_Issued's BFCounselorId) Income Guidelines
 ''' (V_INCOME_GUIDELINES) and List of Items Paid without Issuance (V_ITEMS_PAID_WITHOUT_ISSUANCE).
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' P8 Outreach Listing Report (issue 55): the outreach agencies the report lists (055 ParticipantManager.GetOutReachAgencies,
+''' P8 Outreach Listing Report: the outreach agencies the report lists (055 ParticipantManager.GetOutReachAgencies,
 ''' V_OUTREACHAGENCY) are the agencies kept in OUTREACHAGENCY, with their agency's and county's names.
 ''' </summary>
 Public Class H55gTests

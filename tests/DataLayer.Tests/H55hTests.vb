@@ -1,5 +1,5 @@
 ''' <summary>
-''' P8 the state office report list (issue 55): the breast pump reports read views over the issues the breastfeeding
+''' P8 the state office report list: the breast pump reports read views over the issues the breastfeeding
 ''' windows write (INVENTORYISSUED, CUSTOMER, INVENTORYITEM, INVENTORYRETURNEDITEM): Breast Pump Issuance
 ''' (V_Inventory_Issued), Supplies Issuance (V_INVENTORY_ISSUED_NON_TRACKED_ITEMS), Returned to Manufacturer
 ''' (V_INVENTORY_RETURNED_TO_MANUFACTURER), Loaned to Locations (V_SO_BREASTPUMPS_LOANED_LOCATIONS); and Dual Enrollment

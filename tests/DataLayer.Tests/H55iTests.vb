@@ -1,7 +1,7 @@
 Imports WIC.CaseloadMgmt
 
 ''' <summary>
-''' Issue 55: the state office reports Medicaid Adjunctive Eligibility, Newly Enrolled Pregnant Women by Trimester,
+''' The state office reports Medicaid Adjunctive Eligibility, Newly Enrolled Pregnant Women by Trimester,
 ''' Participant Insurance Type and Survey Results (044 CaseLoadManager) count the rows the program keeps (MEMBER,
 ''' PREGNANCY, HOUSEHOLD, FOODINSTRUMENTSET, the survey's respondents and answers).
 ''' </summary>

@@ -2,7 +2,7 @@ Imports WIC.ServiceAgents
 Imports WIC.Shared.Security
 
 ''' <summary>
-''' h61, issue 53: the Demographics page (062 ctlDemographics) of a folder opened read-only.
+''' The Demographics page (062 ctlDemographics) of a folder opened read-only.
 ''' </summary>
 Public Class H61Tests
     Implements IClassFixture(Of StandInServer)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 51, M2/P4: Schedule Group Class (005 frmScheduleGroupClass) lists a clinic's classes of a day through
+''' M2/P4: Schedule Group Class (005 frmScheduleGroupClass) lists a clinic's classes of a day through
 ''' CalendarManager.GetClassSchedules over V_CLASSSCHEDULES, with the members enrolled in them.
 ''' </summary>
 Public Class H62Tests

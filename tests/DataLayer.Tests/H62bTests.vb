@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 55, M2/M3: the Appointment Types window (018 frmViewAppointmentTypes) finds a type in use through
+''' M2/M3: the Appointment Types window (018 frmViewAppointmentTypes) finds a type in use through
 ''' CalendarManager.GetUpcomingAppointments over V_UpcomingAppointments; Adjust Class Schedules (018
 ''' frmAdjustClassSchedules) finds a class's enrollments through CalendarManager.GetClassEnrollments over V_ClassEnrollments.
 ''' </summary>

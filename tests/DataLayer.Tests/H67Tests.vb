@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 67, F2 Health Information: the household smoking answer (055 ParticipantManager.SaveHouseholdSmokingCode, run
+''' F2 Health Information: the household smoking answer (055 ParticipantManager.SaveHouseholdSmokingCode, run
 ''' again by every later save of the participant) is kept as SQL Server keeps it, '1' in its varchar(1) columns.
 ''' </summary>
 Public Class H67Tests

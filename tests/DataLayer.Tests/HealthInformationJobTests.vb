@@ -5,7 +5,7 @@ Imports WIC.ServiceAgents
 Imports WIC.Shared.Security
 
 ''' <summary>
-''' Issue 60 (F2): a breastfeeding mother's Health Information. Infant(s) Born from This Pregnancy > Edit (062
+''' F2: a breastfeeding mother's Health Information. Infant(s) Born from This Pregnancy > Edit (062
 ''' frmAddInfantInfo) of an infant on WIC whose Date Solids Were Introduced is empty passes its check, a date before the
 ''' birth does not; the Household Smoking answer offered (the HouseholdSmoke list) and saved for her comes back on her
 ''' household (055 ParticipantManager.SaveHouseholdSmokingCode, the last step of her save).
@@ -126,7 +126,7 @@ Public Class HealthInformationJobTests
         GetType(WIC.Windows.Participant.ctlHealthInformation).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page, Nothing)
     End Sub
 
-    ''' <summary>Issue 141: the Reasons Stopped Breastfeeding picked for a child with none stored are kept (062
+    ''' <summary>The Reasons Stopped Breastfeeding picked for a child with none stored are kept (062
     ''' ctlHealthInformation OnGetControlValuesInfantChild); they were dropped.</summary>
     <Fact>
     Public Sub TheStopReasonsPickedForAChildWithNoneStoredAreKept()
@@ -159,7 +159,7 @@ Public Class HealthInformationJobTests
         Assert.Equal("3", participant.ChildBfStoppedReasons.Item(0).StoppedBreastfeedingReasonCode)
     End Sub
 
-    ''' <summary>Issue 141: a postpartum mother's locked, checked Diabetes box keeps her diabetes history (062
+    ''' <summary>A postpartum mother's locked, checked Diabetes box keeps her diabetes history (062
     ''' ctlHealthInformation OnGetControlValuesBFandNonBF); the postpartum flag was written instead.</summary>
     <Fact>
     Public Sub ALockedCheckedDiabetesBoxKeepsHerDiabetesHistory()

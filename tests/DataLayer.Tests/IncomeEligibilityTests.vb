@@ -51,7 +51,7 @@ Public Class IncomeEligibilityTests
         Assert.Equal(#1/5/2026#, CDate(helper.ExecuteScalar("SELECT ORIGINALSCREENDATE FROM INCOMECONTACT WHERE STATEWICID = '30000001' AND SCREENDATE = '2026-03-12'")))
     End Sub
 
-    ''' <summary>Issue 110: Copy (062 frmIncomeCalculator) drops an inactive fixed programme by the id it collected as
+    ''' <summary>Copy (062 frmIncomeCalculator) drops an inactive fixed programme by the id it collected as
     ''' AdjunctiveEligibilty's member as text.</summary>
     <Fact>
     Public Sub CopyDropsAnInactiveFixedProgrammeByItsCollectedId()
@@ -63,7 +63,7 @@ Public Class IncomeEligibilityTests
         Assert.Equal(0, contact.DataSet.INCOMECONTACTADJUNCTIVEITEM.Rows.Count)
     End Sub
 
-    ''' <summary>Issue 125: 062 ctlIncomeHistory asks for each member's adjunctive items by her State WIC ID.</summary>
+    ''' <summary>062 ctlIncomeHistory asks for each member's adjunctive items by her State WIC ID.</summary>
     <Fact>
     Public Sub AMembersAdjunctiveItemsAreReadByHerWicIdThatIsNotTheHouseholds()
         Dim helper = mServer.NewHelper()
@@ -79,7 +79,7 @@ Public Class IncomeEligibilityTests
         Assert.Equal("30000003", Assert.Single(items.INCOMECONTACTADJUNCTIVEITEM).STATEWICID)
     End Sub
 
-    ''' <summary>Issue 143: Add Income Line Item (062 frmAddIncomeLineItem) with income viewed per month (INCOMEVIEWFREQ 12):
+    ''' <summary>Add Income Line Item (062 frmAddIncomeLineItem) with income viewed per month (INCOMEVIEWFREQ 12):
     ''' semi-monthly pay counts 2 periods a month (it took biweekly's 2.15).</summary>
     <Fact>
     Public Sub ASemiMonthlyIncomeViewedPerMonthCountsTwoPeriods()

@@ -4,7 +4,7 @@ Imports WIC.Security
 Imports WIC.Shared.Security
 
 ''' <summary>
-''' Issue 53 (F2 infant): Infants Born From This Pregnancy (062 frmInfantsBornFromThisPregnancy) > Edit opens the infant's
+''' F2 infant: Infants Born From This Pregnancy (062 frmInfantsBornFromThisPregnancy) > Edit opens the infant's
 ''' dialog (frmAddInfantInfo) with the actual delivery date, as Add does: the dialog counts a new infant's age from it, and
 ''' with 01/01/0001 it unchecked and greyed Breastfeeding Now; and the shipped woman's Health Information page.
 ''' </summary>
@@ -84,7 +84,7 @@ Public Class InfantEditJobTests
         Assert.Equal(#12/1/2026#, seen)
     End Sub
 
-    ''' <summary>Issue 91: HT/WT/Blood's Edit on the older of two measurements (the grid's second row, newest first) opens
+    ''' <summary>HT/WT/Blood's Edit on the older of two measurements (the grid's second row, newest first) opens
     ''' the edit dialog on that measurement's own place in her list.</summary>
     <Fact>
     Public Sub EditOpensTheEditDialogOnTheSelectedMeasurement()

@@ -222,7 +222,7 @@ Public Class ManagementConsoleJobTests
             grid.CurrentCell = grid("Delete", 1)
             form.GetType().GetMethod("DeleteCurrentRow", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)
             Assert.Equal({"Ann"}, grid.Rows.Cast(Of DataGridViewRow)().Where(Function(row) row.Visible AndAlso Not row.IsNewRow).Select(Function(row) CStr(row.Cells("FirstName").Value)))
-            ' Ann's too (issue 92): no row of the list is left.
+            ' Ann's too: no row of the list is left.
             grid.CurrentCell = grid("Delete", 0)
             form.GetType().GetMethod("DeleteCurrentRow", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)
             Assert.Empty(grid.Rows.Cast(Of DataGridViewRow)().Where(Function(row) row.Visible AndAlso Not row.IsNewRow))
@@ -244,7 +244,7 @@ Public Class ManagementConsoleJobTests
 
     <Fact>
     Public Sub TheFoodItemWizardsFirstStepHasItsButtonsInsideTheWindow()
-        ' Issue 46: as Food Items > Add opens the wizard (U1): Mono scales step 1 by its font as it loads, and docked before
+        ' As Food Items > Add opens the wizard (U1): Mono scales step 1 by its font as it loads, and docked before
         ' that, its Back, Next and Cancel (anchored to the right) lay past the window's right edge.
         Using wizard As New WicRefUtil.frmFoodItemWizard(WIC.Windows.Common.FormModeTypeEnum.Add)
             wizard.Show()

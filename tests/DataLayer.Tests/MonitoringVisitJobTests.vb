@@ -3,7 +3,7 @@ Imports WIC.ServiceAgents
 Imports WIC.Vendor
 
 ''' <summary>
-''' Issue 59: a violation type given a classification in the reference utility (066 frmViolationTypes), the monitoring
+''' A violation type given a classification in the reference utility (066 frmViolationTypes), the monitoring
 ''' visit of the vendor folder (064 frmMonitoringVisit) and a fine of its violations (064 frmFine), online.
 ''' </summary>
 Public Class MonitoringVisitJobTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 51: ParticipantList (state office) > Activities > Manage Inventory > Breastfeeding Inventory Reports > Multiple-use
+''' ParticipantList (state office) > Activities > Manage Inventory > Breastfeeding Inventory Reports > Multiple-use
 ''' Breast Pump Detail Listing and Breast Pumps Pending Receipt (025 frmBreastfeedingInventoryReports) and Manage Orders > Print Order (025 frmManageOrders),
 ''' through 051 InventoryManager.
 ''' </summary>

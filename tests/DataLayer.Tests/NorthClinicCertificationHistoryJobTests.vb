@@ -14,7 +14,7 @@ Public Class NorthClinicCertificationHistoryJobTests
         mServices.WorkOnlineAs("clinic1", "Clinic123!")
     End Sub
 
-    ''' <summary>F1 (issue 50): the Certification History tab lists a member's ended certification, and Show Details gives its details.</summary>
+    ''' <summary>F1: the Certification History tab lists a member's ended certification, and Show Details gives its details.</summary>
     <Fact>
     Public Sub TheCertificationHistoryListsACertificationAndItsDetails()
         Dim central = mServices.NewCentralHelper()
@@ -28,7 +28,7 @@ Public Class NorthClinicCertificationHistoryJobTests
         Assert.Equal("01/05/2026", CStr(detail.CertificationDetail.Rows(0)("STARTDATE")))
     End Sub
 
-    ''' <summary>F5 (issue 50): benefits issued at the North Clinic to a member enrolled in a class today mark the enrollment kept.</summary>
+    ''' <summary>F5: benefits issued at the North Clinic to a member enrolled in a class today mark the enrollment kept.</summary>
     <Fact>
     Public Sub AClassEnrollmentIsMarkedKept()
         Dim central = mServices.NewCentralHelper()

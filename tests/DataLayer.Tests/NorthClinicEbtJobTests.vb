@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issues 50/51 at the online North Clinic (EBT): the participant and food instrument operations the Participant List and
+''' At the online North Clinic (EBT): the participant and food instrument operations the Participant List and
 ''' Folder call online, through the web services stand-in as the clients call them; Print Benefits after an EBT issuance.
 ''' </summary>
 Public Class NorthClinicEbtJobTests
@@ -90,7 +90,7 @@ Public Class NorthClinicEbtJobTests
 
     ''' <summary>
     ''' F7 EBT Household Demographics with an account change not yet sent: Exit asks "Do you want to save your changes?"
-    ''' once, and Yes sends the account to the processor as Send EBT Data does and closes the window (issue 60: the
+    ''' once, and Yes sends the account to the processor as Send EBT Data does and closes the window (the
     ''' dialog's Exit asked twice, its Cancel result and its own Close each raising the closing).
     ''' </summary>
     <Fact>
@@ -128,7 +128,7 @@ Public Class NorthClinicEbtJobTests
         Assert.Equal("Lane", loaded.EBTAccount(0).LastName.Trim())
     End Sub
 
-    ''' <summary>Issue 51: Print Benefits after an EBT issuance (009 frmEBTBenefitIssuanceReport) loads its definition and shows the benefits issued.</summary>
+    ''' <summary>Print Benefits after an EBT issuance (009 frmEBTBenefitIssuanceReport) loads its definition and shows the benefits issued.</summary>
     <Fact>
     Public Sub PrintBenefitsShowsTheBenefitsIssued()
         Dim data As New WIC.FoodInstruments.dsBenefitIssuanceReport()

@@ -215,7 +215,7 @@ Public Class ParticipantFolderJobTests
         folder.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(folder, Nothing)
     End Sub
 
-    ''' <summary>Issue 109: HT/WT/Blood as the folder enables it for a completed certification (EnableHtWt) offers Add and Edit.</summary>
+    ''' <summary>HT/WT/Blood as the folder enables it for a completed certification (EnableHtWt) offers Add and Edit.</summary>
     <Fact>
     Public Sub TheHtWtBloodPageTheFolderEnablesOffersAddAndEdit()
         Dim page As New WIC.Windows.Participant.ctlHtWtBlood()
@@ -224,7 +224,7 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({True, True}, {page.AddButton.Enabled, page.EditButton.Enabled})
     End Sub
 
-    ''' <summary>Issue 109: Food Prescription as the folder disables it (DisableFoodPrescription, then its list of every
+    ''' <summary>Food Prescription as the folder disables it (DisableFoodPrescription, then its list of every
     ''' prescription) has Add and Edit greyed, and once the folder enables it (EnableFoodPrescription) Add on.</summary>
     <Fact>
     Public Sub TheFoodPrescriptionPageTheFolderDisablesIsGreyedAndOnceEnabledOffersAdd()
@@ -242,7 +242,7 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({False, False, True}, seen)
     End Sub
 
-    ''' <summary>Issue 133: the income calculator the folder disables with the Income tab (DisableIncomeContact) is on again once
+    ''' <summary>The income calculator the folder disables with the Income tab (DisableIncomeContact) is on again once
     ''' the folder enables the tab (EnableIncomeContact) for a participant with a valid certification.</summary>
     <Fact>
     Public Sub TheIncomeCalculatorTheFolderDisablesIsOnAgainOnceTheIncomeTabIsEnabled()
@@ -261,7 +261,7 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({True, False, True}, seen)
     End Sub
 
-    ''' <summary>Issue 109, Nutrition Assessment > Add Contact (062 frmInterviewAgencyContact, opened with the tab's mode): a new
+    ''' <summary>Nutrition Assessment > Add Contact (062 frmInterviewAgencyContact, opened with the tab's mode): a new
     ''' contact takes the certification's start date in the guided script only, as ctlInterviewAgencyTab.CertStartDate does.</summary>
     <Fact>
     Public Sub ANewContactTakesTheCertificationsStartDateInTheGuidedScriptOnly()

@@ -79,7 +79,7 @@ Public Class PotentialDuplicateParticipantsJobTests
 
 End Class
 
-''' <summary>Issue 110: a pair resolved as duplicates (062 frmComparePotentialDuplicateParticipants) lists in the kept
+''' <summary>A pair resolved as duplicates (062 frmComparePotentialDuplicateParticipants) lists in the kept
 ''' participant's Demographics (062 ctlDemographics LoadDuplicates) with the other's name and the key View Dupe opens.</summary>
 Public Class DuplicatesOnDemographicsJobTests
     Inherits ClinicJobTestBase
@@ -102,7 +102,7 @@ Public Class DuplicatesOnDemographicsJobTests
         Assert.Empty(Instance.ParticipantServicesAgent().GetDuplicateParticipantsByStateWicID("20000003").uspGetPotentialDupliateParticipants)
     End Sub
 
-    ''' <summary>Issue 123: the one Compare labels a duplicate is moved to agency and site 88, where View starts her folder
+    ''' <summary>The one Compare labels a duplicate is moved to agency and site 88, where View starts her folder
     ''' (011 Startup: GetUserPermissions with the key's agency and site, then the clinic of that location).</summary>
     <Fact>
     Public Sub TheFolderOfAPairsDuplicateStartsAtLocation88()

@@ -2,7 +2,7 @@ Imports WIC.Participant
 Imports WIC.ServiceAgents
 
 ''' <summary>
-''' The jobs that read the participant views of issue 65 (V_GETRISKFACTORLISTITEMS, V_INELIGIBILITYNOTICE,
+''' The jobs that read the participant views (V_GETRISKFACTORLISTITEMS, V_INELIGIBILITYNOTICE,
 ''' V_NON_PARTICIPATION_REMINDER_NOTICES, V_AddressLabels, V_FOODINSTRUMENTPRINTS) over the rows the windows write.
 ''' </summary>
 Public Class ParticipantViewsJobTests

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
-''' <summary>The reference utility's lists (WicRefUtil, issues 88 and 92): items of one's own deleted through their windows,
+''' <summary>The reference utility's lists (WicRefUtil): items of one's own deleted through their windows,
 ''' online as the state office works, each Yes answered.</summary>
 Public Class RefUtilDeleteJobTests
     Implements IClassFixture(Of WebServicesStandIn)
@@ -35,7 +35,7 @@ Public Class RefUtilDeleteJobTests
 
     <Fact>
     Public Sub TwoAgenciesAddedAreDeletedAndTheFirstIsShown()
-        ' U4 Agencies (issue 92): 078, then 077, each selected and deleted with Yes; the details show the first agency.
+        ' U4 Agencies: 078, then 077, each selected and deleted with Yes; the details show the first agency.
         mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO AGENCY (AGENCYID, NAME, STATECD) VALUES ('077', 'Lake Agency', 'ZZ'), ('078', 'Hill Agency', 'ZZ')")
         Dim shown As New List(Of String)
         Using form As New WicRefUtil.frmAgencies()

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports WIC.ServiceAgents
 
-''' <summary>The reference utility's state-office jobs (WicRefUtil, issues 54 and 50) through the web services.</summary>
+''' <summary>The reference utility's state-office jobs (WicRefUtil) through the web services.</summary>
 Public Class RefUtilStateJobTests
     Implements IClassFixture(Of WebServicesStandIn)
 
@@ -137,7 +137,7 @@ Public Class RefUtilStateJobTests
 
     <Fact>
     Public Sub AHighRiskVolumeScoreSavedIsListed()
-        ' Issue 101: High Risk Volume Scores > Add (OK saves it, then the list reloads).
+        ' High Risk Volume Scores > Add (OK saves it, then the list reloads).
         Dim sent As String = Nothing
         Call New Translator().toXML(New WIC.Utilities.HighRiskVolumeScore With {.EffectiveDate = #12/1/2026#, .VolumeScore = 7, .LowAmount = 100, .HighAmount = 250}, sent)
         ServiceInstance.SystemServices().SaveHighRiskVolumeScore(sent)
@@ -241,10 +241,10 @@ Public Class RefUtilStateJobTests
 
     <Fact>
     Public Sub AnAnswerAddedToAStateQuestionIsKeptUnderIt()
-        ' Issue 94: Maintain Question/Answers, a question selected, Add Answer: "Yes, daily", Active, OK (frmManageSurveyAnswer).
+        ' Maintain Question/Answers, a question selected, Add Answer: "Yes, daily", Active, OK (frmManageSurveyAnswer).
         WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
         Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
-        ' Issue 101: online the window reads and saves through the web services, on the central database.
+        ' Online the window reads and saves through the web services, on the central database.
         Dim central = mServices.NewCentralHelper()
         central.ExecuteNonQuery("INSERT INTO STATEUSECAPTION (CAPTIONID, DESCRIPTION, ORDINALPOSITION, INUSE, REQUIRED) VALUES (941, 'Do you garden?', 0, 'N', 'NVR')")
         Using questions As New WIC.Windows.Participant.frmManageSurveyQuestions(WIC.Security.FeatureTypeEnum.MaintainQuestionAnswers, WIC.Security.AccessVerb.View),
@@ -269,7 +269,7 @@ Public Class RefUtilStateJobTests
 
     <Fact>
     Public Sub ALocalQuestionIsListedWithTheDescriptionsOfItsCategoryAndRequired()
-        ' Issue 108: Local Use Questions lists a Pregnant question saved with Required "Always" (frmManageSurveyQuestions).
+        ' Local Use Questions lists a Pregnant question saved with Required "Always" (frmManageSurveyQuestions).
         WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
         Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("010", "011")
         mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO LOCALUSECAPTION (CAPTIONID, DESCRIPTION, WICSTATUS, ORDINALPOSITION, INUSE, AGENCYID, REQUIRED) VALUES (1081, 'Do you walk daily?', 'P', 1, 'Y', '010', 'AWS')")

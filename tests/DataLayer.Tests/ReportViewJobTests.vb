@@ -1,7 +1,7 @@
 Imports WIC.ServiceAgents
 
 ''' <summary>
-''' Issue 65, P8 clinic/state reports and P9 Assigned Caseload: the views they read (db/schema.sql) over the rows the
+''' P8 clinic/state reports and P9 Assigned Caseload: the views they read (db/schema.sql) over the rows the
 ''' windows write, through the managers the reports call (Client Summary by Service Type, How Clients Heard, Pending
 ''' Certifications, Class Attendance, No-Show, Formula Compliance; the agency caseloads).
 ''' </summary>

@@ -2,7 +2,7 @@ Imports WIC.FoodInstruments
 Imports WIC.Windows.FoodInstruments
 
 ''' <summary>
-''' F1 (issue 60), offline at the Central Clinic: Food Prescription > Edit > Milk 4 -> 5 takes a special prescription
+''' F1, offline at the Central Clinic: Food Prescription > Edit > Milk 4 -> 5 takes a special prescription
 ''' with its end date and physician "Dr. Maria Lopez"; the prescription is saved and reopened as the window shows it
 ''' (009 frmFoodPrescription2: the row's SpecialRXInfo from the stored item, into frmFoodPrescriptionEditItem). The
 ''' name was stored cut to 10 characters ("Dr. Maria "), and the window's start, end and physician labels were lower

@@ -1,5 +1,5 @@
 ''' <summary>
-''' h50b the state office report list (issues 50/55) walked on data with rows: Formula Usage reads its query from the text
+''' The state office report list walked on data with rows: Formula Usage reads its query from the text
 ''' of V_FORMULA_USAGE_ITEMS (044 CaseLoadManager.GetFormualUsageItems, as the services stand-in hands it on); Voided Food
 ''' Instruments reads V_VOIDED_FOODINSTRUMENTS (050 FoodInstrumentsManager.GetVoidedFoodInstruments); Food Instrument
 ''' Redemption the query text of V_FI_RECS_SQLTEXT (044 CaseLoadManager.GetFIRedemptions); Waiting List Summary

@@ -1,5 +1,5 @@
 ''' <summary>
-''' P8 the state office report list (issue 55): the reports that stopped on a missing procedure or query-text view, through
+''' P8 the state office report list: the reports that stopped on a missing procedure or query-text view, through
 ''' the managers the services stand-in hands their operations to: Medical Prescription / Special Formula and their
 ''' expiration-date reports (uspReportGetMedicalPrescriptions, ...RxExpiration), Nutritional Risk Factors at Certification by
 ''' Category, Unduplicated Reported Participation - BF Amt and Ethnicity/Race, and the reports whose SQL is the text of a

@@ -4,7 +4,7 @@ Imports WIC.ServiceAgents
 Imports WIC.Vendor
 
 ''' <summary>
-''' Issue 79: the VendorFolder Event Log's telephone calls, trainings, disqualification and collection (064 windows), saved
+''' The VendorFolder Event Log's telephone calls, trainings, disqualification and collection (064 windows), saved
 ''' online as their windows save them and read back as Details reads them: by the event's or follow-up's id.
 ''' </summary>
 Public Class VendorEventDetailsJobTests
@@ -193,7 +193,7 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal("1", CStr(central.ExecuteScalar("SELECT CURRENTSTATUS FROM VENDOR WHERE VENDORID = '796'")))
     End Sub
 
-    ''' <summary>Issue 83, VF2 Delete > Yes on an Inventory Audit first visit (its second visit below it), a Scheduled Monitoring
+    ''' <summary>VF2 Delete > Yes on an Inventory Audit first visit (its second visit below it), a Scheduled Monitoring
     ''' Visit, a Document and a Compliance Investigation: each event goes with its follow-ups and its type's rows.</summary>
     <Fact>
     Public Sub EventsDeletedTakeTheirFollowupsAndTheirTypesRows()

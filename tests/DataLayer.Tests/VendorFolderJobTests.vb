@@ -148,7 +148,7 @@ Public Class VendorFolderJobTests
     End Sub
 
     ''' <summary>
-    ''' Issue 79: a monitoring visit scheduled from the Event Log (frmScheduleMonitoringVisit, Add Event, then Add Follow-up
+    ''' A monitoring visit scheduled from the Event Log (frmScheduleMonitoringVisit, Add Event, then Add Follow-up
     ''' under it) is an event of the vendor with the other as its follow-up, each keyed by its schedule's ID; its Details
     ''' (the dialog in View) show its date and monitor.
     ''' </summary>
@@ -220,7 +220,7 @@ Public Class VendorFolderJobTests
         Assert.Equal("010", info.VendorAgencies.Cast(Of VendorAgency)().Single(Function(a) a.IsPrimaryAgency).AgencyId)
     End Sub
 
-    ''' <summary>Issue 135: Demographics page 3 of a vendor with no primary agency chosen is refused for its Primary Agency.</summary>
+    ''' <summary>Demographics page 3 of a vendor with no primary agency chosen is refused for its Primary Agency.</summary>
     <Fact>
     Public Sub APageThreeWithNoPrimaryAgencyIsRefused()
         WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
@@ -239,7 +239,7 @@ Public Class VendorFolderJobTests
         Assert.Contains(refused.BrokenRules.Cast(Of DRALENIA.BPDS.Rule)(), Function(r) r.Tag = "PrimaryAgency")
     End Sub
 
-    ''' <summary>Issue 135: the primary agency moved on Demographics page 3 to an agency already shared, the old primary
+    ''' <summary>The primary agency moved on Demographics page 3 to an agency already shared, the old primary
     ''' staying shared, is the vendor's new primary agency.</summary>
     <Fact>
     Public Sub APrimaryAgencyMovedToASharedAgencyIsTheNewPrimary()
@@ -263,7 +263,7 @@ Public Class VendorFolderJobTests
         Assert.Equal("010", info.VendorAgencies.Cast(Of VendorAgency)().Single(Function(a) a.IsPrimaryAgency).AgencyId)
     End Sub
 
-    ''' <summary>VF3 (issue 79): an Inventory Audit - First Visit added to the Event Log opens on a new audit, which its Initial
+    ''' <summary>VF3: an Inventory Audit - First Visit added to the Event Log opens on a new audit, which its Initial
     ''' Inventory saves under a new Inventory Audit event of the vendor.</summary>
     <Fact>
     Public Sub AnInventoryAuditFirstVisitAddedIsSavedUnderItsEvent()
@@ -332,7 +332,7 @@ Public Class VendorFolderJobTests
         Assert.Equal("", central.ExecuteScalar("SELECT IFNULL(Comments, '') FROM InvAuditInvoice WHERE InvAuditID = 9101"))
     End Sub
 
-    ''' <summary>Issue 94: a returned compliance buy's Finish asks its meeting's date and time (064 frmComplianceBuyMeeting) into the
+    ''' <summary>A returned compliance buy's Finish asks its meeting's date and time (064 frmComplianceBuyMeeting) into the
     ''' returned compliance buy that the meeting letter reads.</summary>
     <Fact>
     Public Sub AReturnedComplianceBuysFinishAsksItsMeeting()
@@ -364,7 +364,7 @@ Public Class VendorFolderJobTests
         Assert.Equal("101", meeting.ReturnedComplianceBuy.VendorId)
     End Sub
 
-    ''' <summary>Issue 94: Finish on the empty first benefit page of a returned compliance buy, its meeting given, asks for the
+    ''' <summary>Finish on the empty first benefit page of a returned compliance buy, its meeting given, asks for the
     ''' benefit number (the page's own check) and stops at no conversion of the empty number.</summary>
     <Fact>
     Public Sub FinishOnTheEmptyFirstBenefitPageAsksForTheBenefitNumber()
@@ -397,7 +397,7 @@ Public Class VendorFolderJobTests
         Assert.Contains(shown, Function(m) m.Contains("Benefit Number"))
     End Sub
 
-    ''' <summary>Issue 94: the meeting letter a returned compliance buy's Finish sends (frmSendLetters) shows its letter type.</summary>
+    ''' <summary>The meeting letter a returned compliance buy's Finish sends (frmSendLetters) shows its letter type.</summary>
     <Fact>
     Public Sub TheComplianceBuyMeetingLetterNamesItsType()
         WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
@@ -405,7 +405,7 @@ Public Class VendorFolderJobTests
         Assert.Equal("Compliance Buy Meeting", WIC.Windows.Vendor.frmSendLetters.GetLetterDescription(VendorLetterTypeEnum.ComplianceBuyMeeting))
     End Sub
 
-    ''' <summary>Issue 94: a Waiting List letter sent from the folder to 104's owner at its physical address is made (frmSendLetters).</summary>
+    ''' <summary>A Waiting List letter sent from the folder to 104's owner at its physical address is made (frmSendLetters).</summary>
     <Fact>
     Public Sub AWaitingListLetterToTheOwnerAtThePhysicalAddressIsMade()
         WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
@@ -423,7 +423,7 @@ Public Class VendorFolderJobTests
         Assert.True(generator.VendorLetterCount > 0)
     End Sub
 
-    ''' <summary>Issue 102: the template of each vendor letter (LetterMailMergeGenerator) is in Templates/ and each of its
+    ''' <summary>The template of each vendor letter (LetterMailMergeGenerator) is in Templates/ and each of its
     ''' «fields» is one its letter's definition merges.</summary>
     <Fact>
     Public Sub EachVendorLettersTemplateIsShippedWithTheFieldsItsLetterMerges()
@@ -452,7 +452,7 @@ Public Class VendorFolderJobTests
         Assert.True(letters.Count > 25)
     End Sub
 
-    ''' <summary>Issue 102: the Vendor Denial letter (frmSendLetters, as frmDenyVendor opens it for All Owners at the Physical
+    ''' <summary>The Vendor Denial letter (frmSendLetters, as frmDenyVendor opens it for All Owners at the Physical
     ''' address) carries the denial reasons it was given.</summary>
     <Fact>
     Public Sub AVendorDenialLetterCarriesItsReasons()
@@ -468,7 +468,7 @@ Public Class VendorFolderJobTests
         Assert.Equal("Failed price limits", CType(letter.ReportDefinition.DataSource(0), VendorLetterItem).DeniedReason2)
     End Sub
 
-    ''' <summary>Issue 105: a store contact given the Salutation dictionary's Ms. (whose code 061 ctlContactManager saves) is
+    ''' <summary>A store contact given the Salutation dictionary's Ms. (whose code 061 ctlContactManager saves) is
     ''' greeted "Dear Ms. Stockton:" by the Vendor Application letter, whose template reads «Salutation» «LastName».</summary>
     <Fact>
     Public Sub AStoreContactGivenMsIsGreetedMsInALetter()

@@ -2,7 +2,7 @@ Imports WIC.ServiceAgents
 Imports WIC.Vendor
 
 ''' <summary>
-''' Issue 113: the vendor procedures as their windows' agents call them online at the state office: Create New Template's
+''' The vendor procedures as their windows' agents call them online at the state office: Create New Template's
 ''' fields (064 frmCreateNewTemplate), Manage Monitoring Visits' vendors (040), an Event Log sub-tab (036 ctlEventsTab),
 ''' an event's attached documents (064 ctlDocumentScanning), the application's peer group step (064
 ''' CtlPeerGroupSelection) and an event deleted from the Event Log.
@@ -85,7 +85,7 @@ Public Class VendorProcedureJobTests
         Assert.Equal(0L, CLng(central.ExecuteScalar("SELECT COUNT(*) FROM VendorCompletedCertificationSteps WHERE VendorID = '1136'")))
     End Sub
 
-    ''' <summary>Issue 122: Event Log > Authorization of a vendor with no contract (036 ctlEvents sends Date.MaxValue as the
+    ''' <summary>Event Log > Authorization of a vendor with no contract (036 ctlEvents sends Date.MaxValue as the
     ''' end): the step it completed comes with its date, the tree's mark.</summary>
     <Fact>
     Public Sub AStepCompletedIsMarkedForAnOpenEndedRange()

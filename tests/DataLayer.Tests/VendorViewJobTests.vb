@@ -3,7 +3,7 @@ Imports WIC.ServiceAgents
 Imports WIC.Vendor
 
 ''' <summary>
-''' Issue 65: the vendor views that jobs read (V_UNVOIDED_FOOD_INSTRUMENTS, V_VENDORPROFILE_REDEMPTION_HISTORY,
+''' The vendor views that jobs read (V_UNVOIDED_FOOD_INSTRUMENTS, V_VENDORPROFILE_REDEMPTION_HISTORY,
 ''' V_TERMINATED_VENDORS, V_VENDOR_COMPLAINT), through the programs' SOAP clients as their windows call them, on what the
 ''' windows' saves write into the central database.
 ''' </summary>

@@ -39,7 +39,7 @@ Public Class WebServicesTests
         Assert.Equal(HttpStatusCode.Unauthorized, CType(refused.Response, HttpWebResponse).StatusCode)
     End Sub
 
-    ''' <summary>Issue 121: online, the session manager counts a wrong password (the services' 401) toward the lockout.</summary>
+    ''' <summary>Online, the session manager counts a wrong password (the services' 401) toward the lockout.</summary>
     <Fact>
     Public Sub AWrongPasswordOnlineIsALoginsInvalidPassword()
         Assert.Equal(WIC.Shared.Security.LoginResultType.InvalidPassword, WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123?").ResultType)
@@ -97,7 +97,7 @@ Public Class WebServicesTests
         Assert.False(Instance.SystemServicesAgent.IsClinicOnline("010", "011"))
     End Sub
 
-    ''' <summary>Issue 114: a sign-on locked out online (031 Startup) saves the profile and reads the answer back as the
+    ''' <summary>A sign-on locked out online (031 Startup) saves the profile and reads the answer back as the
     ''' profile (an empty answer gave "Root element is missing." in place of the lockout message).</summary>
     <Fact>
     Public Sub AProfileSavedLockedOutOnlineComesBackLocked()
@@ -114,7 +114,7 @@ Public Class WebServicesTests
         Assert.True(saved.IsLockedOut)
     End Sub
 
-    ''' <summary>Issue 114: Y4 EBT management's QUALATIA Return File Service log (007 frmEBTManagementUtil) lists a row of
+    ''' <summary>Y4 EBT management's QUALATIA Return File Service log (007 frmEBTManagementUtil) lists a row of
     ''' that process from SCHEDULEDJOBLOG, as the end-of-day log, and its Purge takes it away.</summary>
     <Fact>
     Public Sub AReturnFileServiceLogRowIsListedThenPurged()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' h50d: the Participant Folder opened at the state office of a state that uses local MIMETO servers sets its System Tools
+''' The Participant Folder opened at the state office of a state that uses local MIMETO servers sets its System Tools
 ''' menu (frmParticipantFolder.DisableSystemToolBarForMIMETO, from the load's worker) as the office builds it.
 ''' </summary>
 Public Class H50dTests

@@ -61,7 +61,7 @@ Public Class ParticipantListTests
     End Sub
 
     ''' <summary>P5 Work with On-site Group: labels first with Mailing Benefits alone, Avery5160 from position 1, are not refused
-    ''' as past the sheet (h75d's walk: "must be between 1 and 0").</summary>
+    ''' as past the sheet (on the walk: "must be between 1 and 0").</summary>
     <Fact>
     Public Sub OnSiteGroupLabelsWithMailingAloneFromPositionOneAreNotRefused()
         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -80,7 +80,7 @@ Public Class ParticipantListTests
     End Sub
 
     ''' <summary>P5 Work with On-site Group: Generate Labels First cleared and checked again (with a notification) still offers the
-    ''' label stocks (h75d's walk: the printer and stock lists were empty, and Apply said 'Invalid Label Type.').</summary>
+    ''' label stocks (on the walk: the printer and stock lists were empty, and Apply said 'Invalid Label Type.').</summary>
     <Fact>
     Public Sub OnSiteGroupLabelsCheckedAgainStillOfferTheLabelStocks()
         Using form As New ParticipantList.frmOnSiteGroup()
@@ -96,7 +96,7 @@ Public Class ParticipantListTests
         End Using
     End Sub
 
-    ''' <summary>Issue 120: a period without benefits gets a read-only empty text cell in its check box's place, the row's
+    ''' <summary>A period without benefits gets a read-only empty text cell in its check box's place, the row's
     ''' other cells staying in their columns (Mono's cell setter inserts), for two members with two and one periods.</summary>
     <Fact>
     Public Sub APeriodWithoutBenefitsLosesItsCheckBoxInPlace()

@@ -12,7 +12,7 @@ Public Class CertificationStepTests
         End Using
     End Sub
 
-    ''' <summary>Issue 137: Cancel (or the close box) on a step with OK and Cancel (Demographics, Health Info, Referrals) reaches
+    ''' <summary>Cancel (or the close box) on a step with OK and Cancel (Demographics, Health Info, Referrals) reaches
     ''' the guided script as Cancel: the step's closing no longer turns it into OK, which the script took as a completed step.</summary>
     <Fact>
     Public Sub ACancelledDemographicsStepClosesWithCancel()

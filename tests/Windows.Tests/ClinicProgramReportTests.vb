@@ -3,7 +3,7 @@ Imports WIC.Reporting
 Imports WIC.Windows.Reporting
 
 ''' <summary>
-''' Issue 51: reports of the clinic and direct distribution programs through their shipped stand-in definitions
+''' Reports of the clinic and direct distribution programs through their shipped stand-in definitions
 ''' (Reports/), with the parameters their windows hand them.
 ''' </summary>
 Public Class ClinicProgramReportTests

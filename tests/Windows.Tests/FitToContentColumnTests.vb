@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>061's DgvColDescription.Setup over the Inventory Audit summary grid's columns (064 frmInvAud), whose counts are "fit to content" (issue 86).</summary>
+''' <summary>061's DgvColDescription.Setup over the Inventory Audit summary grid's columns (064 frmInvAud), whose counts are "fit to content".</summary>
 Public Class FitToContentColumnTests
 
     <Fact>

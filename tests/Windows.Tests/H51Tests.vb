@@ -3,7 +3,7 @@ Imports WIC.Reporting
 Imports WIC.Windows.Reporting
 
 ''' <summary>
-''' Issues 51/50: the Group Class Roster (005 frmGenerateClassRoster) and the Monthly Termination Summary (062
+''' The Group Class Roster (005 frmGenerateClassRoster) and the Monthly Termination Summary (062
 ''' frmStateOfficeReportList) through their shipped stand-in definitions, with the data and parameters the windows hand them.
 ''' </summary>
 Public Class H51Tests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 53 F6 (009 frmCaptureSignature, Add/Replace Set after an issuance signed the same day): each Capture makes a new
+''' F6 (009 frmCaptureSignature, Add/Replace Set after an issuance signed the same day): each Capture makes a new
 ''' pad controller; after a capture with a stroke, the next capture's pad holds no ink and its OK touched with no stroke
 ''' gives no signature data (Save then answers "Signature is required to proceed.").
 ''' </summary>

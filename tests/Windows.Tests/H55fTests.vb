@@ -3,7 +3,7 @@ Imports WIC.Reporting
 Imports WIC.Windows.Reporting
 
 ''' <summary>
-''' P8 Formula Supplementation of Breastfed Infants (issue 55): the rows CaseLoadManager.GetFormulaSupplementOfBFI returns
+''' P8 Formula Supplementation of Breastfed Infants: the rows CaseLoadManager.GetFormulaSupplementOfBFI returns
 ''' (its table FormulaSupplementOfBFI_TTX) are in the report its definition (062 FormulaSupplementOfBFIReportDefinition) gives.
 ''' </summary>
 Public Class H55fTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' P8 the state office report list (issue 55): Migrant Enrollment / Participation, Newly Enrolled Pregnant Women by
+''' P8 the state office report list: Migrant Enrollment / Participation, Newly Enrolled Pregnant Women by
 ''' Trimester, Non-participation Reason by Category and Outreach Listing through their definitions (062
 ''' MigrantReportDefinition and the others) with the parameters the report list (062 frmStateOfficeReportList) hands them.
 ''' </summary>

@@ -1,4 +1,4 @@
-''' <summary>Issue 75: the Label Type list of the address label options (061 ctlAddressLabels) that the outreach listing and
+''' <summary>The Label Type list of the address label options (061 ctlAddressLabels) that the outreach listing and
 ''' the appointment notices show offers the three stocks their dialogs print (it offered every name of the label type
 ''' enum, and "Type5160" gave "Invalid Label Type").</summary>
 Public Class LabelTypeListTests
@@ -13,7 +13,7 @@ Public Class LabelTypeListTests
         End Using
     End Sub
 
-    ''' <summary>Issue 110: the benefits' address label dialog (009 frmGenerateAddressLabelForChecks, opened by
+    ''' <summary>The benefits' address label dialog (009 frmGenerateAddressLabelForChecks, opened by
     ''' CheckProcess.GenerateAddressLabels) opens with its label printer and stock to choose.</summary>
     <Fact>
     Public Sub TheBenefitsAddressLabelDialogOpensWithThePrinterAndStockToChoose()

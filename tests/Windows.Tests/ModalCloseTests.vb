@@ -39,7 +39,7 @@ Public Class ModalCloseTests
         Assert.Equal(0, validated)
     End Sub
 
-    ''' <summary>Issue 20: a folder closed validates its active control alone, as on Windows (Mono's close validated every
+    ''' <summary>A folder closed validates its active control alone, as on Windows (Mono's close validated every
     ''' child: the Health Information page never loaded gave 'Object reference not set' before the save prompt).</summary>
     <Fact>
     Public Sub AFormClosedValidatesOnlyItsActiveControl()
@@ -75,7 +75,7 @@ Public Class ModalCloseTests
         Assert.Equal("active ", validated)
     End Sub
 
-    ''' <summary>Issue 44: a main window whose Closing calls Application.Exit (ParticipantList's CloseClinicApplication) closes:
+    ''' <summary>A main window whose Closing calls Application.Exit (ParticipantList's CloseClinicApplication) closes:
     ''' Mono's Application.Exit raised that Closing again and again until the stack overflowed. On a thread of its own, so
     ''' the exit's quit message ends no other test's loop.</summary>
     <Fact>

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>Issue 20 (P12, certifying a postpartum woman): the postpartum BMI of 062's Health Information page reads the
+''' <summary>P12, certifying a postpartum woman: the postpartum BMI of 062's Health Information page reads the
 ''' postpartum page's LMP Start Date (it read the pregnancy page's, which a postpartum woman leaves empty: leaving Weight
 ''' at Delivery ended the guided script on 'Conversion from type DBNull to type Date').</summary>
 Public Class PostpartumBmiTests
@@ -23,7 +23,7 @@ Public Class PostpartumBmiTests
         End Using
     End Sub
 
-    ''' <summary>Issue 141: with the postpartum LMP Start Date empty (the pregnancy page's filled) the BMI stays blank;
+    ''' <summary>With the postpartum LMP Start Date empty (the pregnancy page's filled) the BMI stays blank;
     ''' it ended on 'Conversion from type DBNull to type Date'.</summary>
     <Fact>
     Public Sub AnEmptyPostpartumLmpStartDateLeavesTheBmiBlank()

@@ -21,7 +21,7 @@ Public Class ReferralProgramsViewTests
         End Using
     End Sub
 
-    ''' <summary>Issue 143: the participant read back from a Referrals tab not yet shown (062 ctlReferrals, before its Load, as on
+    ''' <summary>The participant read back from a Referrals tab not yet shown (062 ctlReferrals, before its Load, as on
     ''' a folder tab never opened) keeps her other program contacts (the tab's blank values cleared them).</summary>
     <Fact>
     Public Sub AReferralsTabNotYetShownLeavesTheParticipantsProgramContacts()

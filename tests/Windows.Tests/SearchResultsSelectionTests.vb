@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
-''' <summary>Issue 90 (Maintain Local Nutrition Assessment Questions, 062 frmInterviewAgencyQuestions): the row a search
+''' <summary>Maintain Local Nutrition Assessment Questions (062 frmInterviewAgencyQuestions): the row a search
 ''' selects in 061's search results (SelectRow) can be edited, copied and deleted.</summary>
 Public Class SearchResultsSelectionTests
 

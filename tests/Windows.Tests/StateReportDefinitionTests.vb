@@ -3,7 +3,7 @@ Imports WIC.Reporting
 Imports WIC.Windows.Reporting
 
 ''' <summary>
-''' P8 the state office report list (issue 55): Breastfeeding Initiation and WIC Participation per FNS-798 through their
+''' P8 the state office report list: Breastfeeding Initiation and WIC Participation per FNS-798 through their
 ''' shipped definitions with the parameters their invokers (062 BFInitiationReportInvoker, WicParticipationPerFNS798Invoker)
 ''' set: the default ones of the definition, and the invoker's own (the sub-title and description; the month headings M0-M11).
 ''' </summary>

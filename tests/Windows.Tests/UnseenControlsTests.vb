@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>Issue 66: buttons and labels a user could not see.</summary>
+''' <summary>Buttons and labels a user could not see.</summary>
 Public Class UnseenControlsTests
 
     ''' <summary>VF2 compliance investigation > Run Analysis, V9 (064 frmHiRisk_Analysis): OK and Cancel lie within the window
@@ -54,7 +54,7 @@ Public Class UnseenControlsTests
         End Using
     End Sub
 
-    ''' <summary>Issue 71: the lists of the P8 Formula Usage, report period/agency, FI redemption and outreach listing dialogs
+    ''' <summary>The lists of the P8 Formula Usage, report period/agency, FI redemption and outreach listing dialogs
     ''' and the vendor Special Training window (061, 064): each list's entries are taller than a line of their font (Mono
     ''' draws no entry of a ComboBox whose ItemHeight is 13; the lists opened blank).</summary>
     <Fact>
@@ -70,7 +70,7 @@ Public Class UnseenControlsTests
         Next
     End Sub
 
-    ''' <summary>Issue 89: a participant folder's Appointments tab (005 ctlAppointments): its five buttons each hold a line of
+    ''' <summary>A participant folder's Appointments tab (005 ctlAppointments): its five buttons each hold a line of
     ''' their caption inside their border (Mono draws a button's caption within 4 pixels of each edge, and no line taller
     ''' than that room: at 20 pixels high none showed).</summary>
     <Fact>
@@ -83,7 +83,7 @@ Public Class UnseenControlsTests
         End Using
     End Sub
 
-    ''' <summary>Issue 100: the appointment confirmation's, the block reschedule's, View Appointments for Date's and the direct
+    ''' <summary>The appointment confirmation's, the block reschedule's, View Appointments for Date's and the direct
     ''' shipment redemption's captions each hold a line of their font (Mono draws no line taller than its label: at 12 and 13
     ''' pixels high none showed).</summary>
     <Fact>
@@ -99,7 +99,7 @@ Public Class UnseenControlsTests
         Next
     End Sub
 
-    ''' <summary>Issue 105: VendorList Send Form Letters: the Custom Letter Sent Summary (064 frmLettersSentSummary), the letter
+    ''' <summary>VendorList Send Form Letters: the Custom Letter Sent Summary (064 frmLettersSentSummary), the letter
     ''' window's Letter Type (frmSendLetters) and the letter generation's Progress Status (frmVendorLetterGenerationCustom):
     ''' each caption holds a line of its font (Mono draws no line taller than its label: at 13 and 16 pixels high none showed).</summary>
     <Fact>
@@ -115,7 +115,7 @@ Public Class UnseenControlsTests
         Next
     End Sub
 
-    ''' <summary>Issue 126: Nutrition Assessment's Summary of Selected Contact (062 ctlInterviewAgencyTab.LoadContactText)
+    ''' <summary>Nutrition Assessment's Summary of Selected Contact (062 ctlInterviewAgencyTab.LoadContactText)
     ''' puts each Q: and A: on a line of its own, answers blue (Mono's RichTextBox breaks no line on a lone CR).</summary>
     <Fact>
     Public Sub TheContactSummaryPutsEachQuestionAndAnswerOnALine()

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>Issue 99: Upload Document (064 frmUploadDocument), OK with a path to no file: the message, and the dialog stays
+''' <summary>Upload Document (064 frmUploadDocument), OK with a path to no file: the message, and the dialog stays
 ''' open with the path typed (Mono closed it as OK's own DialogResult was set, before btnOK_Click's reset to None).</summary>
 Public Class UploadDocumentTests
 

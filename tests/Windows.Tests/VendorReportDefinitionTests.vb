@@ -4,7 +4,7 @@ Imports WIC.Reporting
 Imports WIC.Windows.Reporting
 
 ''' <summary>
-''' Issue 51: the vendor report definitions the 040/064 windows reach, each through its report class (or, for 040's peer group
+''' The vendor report definitions the 040/064 windows reach, each through its report class (or, for 040's peer group
 ''' prices, its table and parameters) with the parameters its invoker hands: the mailing labels of Send Letters in each
 ''' label type, the batch details' billing statement and Peer Group Average's price listing.
 ''' </summary>
