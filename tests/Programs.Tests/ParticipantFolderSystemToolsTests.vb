@@ -2,11 +2,11 @@
 ''' The Participant Folder opened at the state office of a state that uses local MIMETO servers sets its System Tools
 ''' menu (frmParticipantFolder.DisableSystemToolBarForMIMETO, from the load's worker) as the office builds it.
 ''' </summary>
-Public Class H50dTests
+Public Class ParticipantFolderSystemToolsTests
 
     <Fact>
     Public Sub AtTheStateOfficeTheFolderSetsItsSystemToolsWithoutIndexingPastTheMenu()
-        Dim dir As String = System.IO.Path.GetDirectoryName(GetType(H50dTests).Assembly.Location)
+        Dim dir As String = System.IO.Path.GetDirectoryName(GetType(ParticipantFolderSystemToolsTests).Assembly.Location)
         Dim folderType As Type = System.Reflection.Assembly.LoadFrom(System.IO.Path.Combine(dir, "ParticipantFolder.exe")).GetType("ParticipantFolder.frmParticipantFolder")
         Dim menuType As Type = System.Reflection.Assembly.LoadFrom(System.IO.Path.Combine(dir, "WIC.Windows.Participant.dll")).GetType("WIC.Windows.Participant.ContextMenu")
         Dim flags As System.Reflection.BindingFlags = System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Public

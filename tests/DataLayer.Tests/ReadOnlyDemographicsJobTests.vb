@@ -4,7 +4,7 @@ Imports WIC.Shared.Security
 ''' <summary>
 ''' The Demographics page (062 ctlDemographics) of a folder opened read-only.
 ''' </summary>
-Public Class H61Tests
+Public Class ReadOnlyDemographicsJobTests
     Implements IClassFixture(Of StandInServer)
 
     Private ReadOnly mServer As StandInServer

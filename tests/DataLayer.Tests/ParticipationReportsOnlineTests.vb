@@ -5,7 +5,7 @@ Imports WIC.ServiceAgents
 ''' Redeemed Participation High Risk Priority Goal's estimated eligibles, asked of the web services stand-in as the window
 ''' asks them, on the rows the month end writes.
 ''' </summary>
-Public Class H50aReportListTests
+Public Class ParticipationReportsOnlineTests
     Implements IClassFixture(Of WebServicesStandIn)
 
     Private ReadOnly mServices As WebServicesStandIn
@@ -55,7 +55,7 @@ End Class
 ''' Referrals from WIC to Outside Agencies (the state office report list): V_REFRRAL, which 055 GetReferrals searches,
 ''' lists each program of the referral contacts the folder's Referrals tab saves, at the contact's agency and clinic.
 ''' </summary>
-Public Class H50aReferralReportTests
+Public Class ReferralReportViewTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

@@ -3,11 +3,11 @@
 ''' Trimester, Non-participation Reason by Category and Outreach Listing through their definitions (062
 ''' MigrantReportDefinition and the others) with the parameters the report list (062 frmStateOfficeReportList) hands them.
 ''' </summary>
-Public Class H55gTests
+Public Class MigrantAndOutreachReportTests
 
     Private Shared Function Print(ByVal definition As WIC.Reporting.TTXReportDefinition) As String
         definition.ReportPath = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Reports", definition.ReportPath.Substring(definition.ReportPath.LastIndexOf("\"c) + 1))
-        Dim output As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "wic-h55g-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Dim output As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "wic-state-reports-" & Guid.NewGuid().ToString("N") & ".pdf")
         Call New WIC.Windows.Reporting.ReportEngine().CreateReport(definition, New WIC.Windows.Reporting.PDFOutputSettings(output))
         Dim text As String = System.IO.File.ReadAllText(output)
         System.IO.File.Delete(output)

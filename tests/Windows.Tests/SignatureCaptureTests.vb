@@ -3,7 +3,7 @@
 ''' pad controller; after a capture with a stroke, the next capture's pad holds no ink and its OK touched with no stroke
 ''' gives no signature data (Save then answers "Signature is required to proceed.").
 ''' </summary>
-Public Class H53aTests
+Public Class SignatureCaptureTests
 
     ''' <summary>Opens the pad as Capture does and shows its signature screen; the mouse on the 4x3 pad's 240x128 LCD.</summary>
     Private Shared Function OpenPad(pressed As Threading.ManualResetEventSlim, ByRef mouse As Action(Of String, Integer, Integer)) As WIC.Windows.Common.SignatureDeviceController

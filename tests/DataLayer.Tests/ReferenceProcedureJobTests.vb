@@ -5,7 +5,7 @@ Imports WIC.ServiceAgents
 ''' Monitoring Resources (U5) and Risk Factors' high risk threshold (U2), the survey questions' in-use check (WicRefUtil
 ''' State Use Questions, WicSystemAdmin Local Use Questions), WicSystemAdmin Programs' change of a program's level (Y2).
 ''' </summary>
-Public Class H55bTests
+Public Class ReferenceProcedureJobTests
     Implements IClassFixture(Of WebServicesStandIn)
 
     Private ReadOnly mServices As WebServicesStandIn

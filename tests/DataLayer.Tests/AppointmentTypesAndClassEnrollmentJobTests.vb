@@ -3,7 +3,7 @@
 ''' CalendarManager.GetUpcomingAppointments over V_UpcomingAppointments; Adjust Class Schedules (018
 ''' frmAdjustClassSchedules) finds a class's enrollments through CalendarManager.GetClassEnrollments over V_ClassEnrollments.
 ''' </summary>
-Public Class H62bTests
+Public Class AppointmentTypesAndClassEnrollmentJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

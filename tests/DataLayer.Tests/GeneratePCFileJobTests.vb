@@ -4,7 +4,7 @@ Imports WIC.Participant
 ''' The state office's Generate PC20XX File (061 frmGeneratePCFile): its check for clinics without the code
 ''' the file's lines start with (uspGetMissingPC20XXAgencies) and the rows of the program year it writes (uspGetUSDAData).
 ''' </summary>
-Public Class H55jTests
+Public Class GeneratePCFileJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

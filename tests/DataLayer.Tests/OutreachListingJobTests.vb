@@ -2,7 +2,7 @@
 ''' P8 Outreach Listing Report: the outreach agencies the report lists (055 ParticipantManager.GetOutReachAgencies,
 ''' V_OUTREACHAGENCY) are the agencies kept in OUTREACHAGENCY, with their agency's and county's names.
 ''' </summary>
-Public Class H55gTests
+Public Class OutreachListingJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

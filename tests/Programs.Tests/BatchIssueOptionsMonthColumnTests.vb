@@ -2,7 +2,7 @@
 ''' P12 batch issue: the options window's month columns (frmBatchIssueOptions.GetMonthSeqNumber) place a
 ''' period of the next year after this month when the batch's earliest second period is a January.
 ''' </summary>
-Public Class H55eTests
+Public Class BatchIssueOptionsMonthColumnTests
 
     <Fact>
     Public Sub ANextYearsJanuaryPeriodGetsAMonthColumnAfterThisMonth()

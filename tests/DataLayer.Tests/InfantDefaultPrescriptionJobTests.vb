@@ -6,7 +6,7 @@ Imports WIC.ServiceAgents
 ''' (009 DefaultPrescripton, made by the system) adds a prescription for each of her later age categories, each with the
 ''' formula picked for her.
 ''' </summary>
-Public Class H53bTests
+Public Class InfantDefaultPrescriptionJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

@@ -3,7 +3,7 @@
 ''' and Nutrition Education Contacts V_NUTRITION_CONTACTS (044 CaseLoadManager), views over the certifications and the
 ''' education contacts.
 ''' </summary>
-Public Class H51Tests
+Public Class TerminationAndNutritionContactReportTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

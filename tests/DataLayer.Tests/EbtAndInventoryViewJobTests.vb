@@ -5,7 +5,7 @@ Imports WIC.FoodInstruments
 ''' P11 EBT disposition and Reject Info (050 FoodInstrumentsManager), P10 brand and brand type lists and the
 ''' Breastfeeding Item Inventory report (051 InventoryManager) read their views over the rows the windows write.
 ''' </summary>
-Public Class V65cViewJobTests
+Public Class EbtAndInventoryViewJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

@@ -2,7 +2,7 @@
 ''' F2 Health Information: the household smoking answer (055 ParticipantManager.SaveHouseholdSmokingCode, run
 ''' again by every later save of the participant) is kept as SQL Server keeps it, '1' in its varchar(1) columns.
 ''' </summary>
-Public Class H67Tests
+Public Class HouseholdSmokingAnswerJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

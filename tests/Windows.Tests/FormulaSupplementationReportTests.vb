@@ -6,7 +6,7 @@ Imports WIC.Windows.Reporting
 ''' P8 Formula Supplementation of Breastfed Infants: the rows CaseLoadManager.GetFormulaSupplementOfBFI returns
 ''' (its table FormulaSupplementOfBFI_TTX) are in the report its definition (062 FormulaSupplementOfBFIReportDefinition) gives.
 ''' </summary>
-Public Class H55fTests
+Public Class FormulaSupplementationReportTests
 
     <Fact>
     Public Sub FormulaSupplementationShowsTheAgenciesCounts()
@@ -18,7 +18,7 @@ Public Class H55fTests
         table.Rows.Add("010", "2", "1", "1")
         Dim definition As New WIC.Windows.Participant.FormulaSupplementOfBFIReportDefinition(data, New IReportParameter() {New ReportParameter("RPTHEADING", "Test State WIC Program"), New ReportParameter("REPORTPERIOD", "Month of December  2026"), New ReportParameter("USERNAME", "Clara C Clinic"), New ReportParameter("ENDOFLISTING", "Y")})
         definition.ReportPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Reports", "rptFormulaSupplementOfBFI.rpt")
-        Dim output As String = Path.Combine(Path.GetTempPath(), "wic-h55f-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Dim output As String = Path.Combine(Path.GetTempPath(), "wic-formula-supplementation-" & Guid.NewGuid().ToString("N") & ".pdf")
 
         Call New ReportEngine().CreateReport(definition, New PDFOutputSettings(output))
 

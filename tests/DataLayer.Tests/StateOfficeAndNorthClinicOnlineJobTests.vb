@@ -2,7 +2,7 @@
 ''' Jobs walked at the state office and the online North Clinic, through the web services stand-in as
 ''' their windows ask.
 ''' </summary>
-Public Class H50bTests
+Public Class StateOfficeAndNorthClinicOnlineJobTests
     Implements IClassFixture(Of WebServicesStandIn)
 
     Private ReadOnly mServices As WebServicesStandIn

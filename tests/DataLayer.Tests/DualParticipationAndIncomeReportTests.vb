@@ -3,7 +3,7 @@
 ''' text from V_DUAL_PARTICIPATION) Breast Pump Issuance to Breastfeeding Counselors (V_Inventory_Issued's BFCounselorId) Income Guidelines
 ''' (V_INCOME_GUIDELINES) and List of Items Paid without Issuance (V_ITEMS_PAID_WITHOUT_ISSUANCE).
 ''' </summary>
-Public Class H55fTests
+Public Class DualParticipationAndIncomeReportTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

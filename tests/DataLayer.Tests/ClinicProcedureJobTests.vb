@@ -9,7 +9,7 @@ Imports WIC.Shared.Security
 ''' (uspUpdateBatchIssueDetail) and F5's EBT issuance tying its issuance numbers to the saved sets
 ''' (uspUpdateEBTIssuanceCrossRef).
 ''' </summary>
-Public Class H55aTests
+Public Class ClinicProcedureJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

@@ -5,7 +5,7 @@ Imports WIC.CaseloadMgmt
 ''' Participant Insurance Type and Survey Results (044 CaseLoadManager) count the rows the program keeps (MEMBER,
 ''' PREGNANCY, HOUSEHOLD, FOODINSTRUMENTSET, the survey's respondents and answers).
 ''' </summary>
-Public Class H55iTests
+Public Class MedicaidAndSurveyReportTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

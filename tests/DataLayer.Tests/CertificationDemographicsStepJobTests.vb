@@ -4,7 +4,7 @@ Imports WIC.ServiceAgents
 ''' F2 certification guided script: the Demographics step (045 frmCertificationStep, 062 ctlDemographics)
 ''' hands the category chosen back to the member, so a change from Pregnant to Breastfeeding is seen as a category change.
 ''' </summary>
-Public Class H55dTests
+Public Class CertificationDemographicsStepJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

@@ -5,7 +5,7 @@ Imports WIC.ServiceAgents
 ''' F1 Nutrition Assessment tab: a pregnant woman's new contact (as 062 frmInterviewAgencyContact loads it) is
 ''' asked the shipped state assessment's two questions, the short answer first.
 ''' </summary>
-Public Class H55eTests
+Public Class NutritionAssessmentContactJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

@@ -2,7 +2,7 @@
 ''' M2/P4: Schedule Group Class (005 frmScheduleGroupClass) lists a clinic's classes of a day through
 ''' CalendarManager.GetClassSchedules over V_CLASSSCHEDULES, with the members enrolled in them.
 ''' </summary>
-Public Class H62Tests
+Public Class ScheduleGroupClassJobTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 

@@ -6,7 +6,7 @@ Imports WIC.Windows.Reporting
 ''' The Group Class Roster (005 frmGenerateClassRoster) and the Monthly Termination Summary (062
 ''' frmStateOfficeReportList) through their shipped stand-in definitions, with the data and parameters the windows hand them.
 ''' </summary>
-Public Class H51Tests
+Public Class ClassRosterAndTerminationReportTests
 
     ''' <summary>P8 clinic report list > Group Class Roster > a day's class > OK: the roster lists each enrolled participant.</summary>
     <Fact>

@@ -5,7 +5,7 @@
 ''' (V_INVENTORY_RETURNED_TO_MANUFACTURER), Loaned to Locations (V_SO_BREASTPUMPS_LOANED_LOCATIONS); and Dual Enrollment
 ''' (V_DUAL_ENROLLMENT over DUPLICATEENROLLPARTICIPATION and the members).
 ''' </summary>
-Public Class H55hTests
+Public Class BreastPumpReportViewTests
     Inherits ClinicJobTestBase
     Implements IClassFixture(Of StandInServer)
 
