@@ -726,7 +726,7 @@ CREATE TABLE WtAge (
     M float NULL
 );
 
--- WtHeight: Mapping/WeightLengthMapping.2.vb
+-- WtHeight: Mapping/WeightLengthMapping.WtHeightAndWtLengthMappings.vb
 CREATE TABLE WtHeight (
     Sex int NULL,
     HeightCm float NULL,
@@ -735,7 +735,7 @@ CREATE TABLE WtHeight (
     M float NULL
 );
 
--- WtLength: Mapping/WeightLengthMapping.2.vb
+-- WtLength: Mapping/WeightLengthMapping.WtHeightAndWtLengthMappings.vb
 CREATE TABLE WtLength (
     Sex int NULL,
     LengthCm float NULL,
