@@ -6720,7 +6720,7 @@ CREATE TABLE REFCONTACTSTATE (
     PRIMARY KEY (STATEWICID, REFERRALDATE, REFAGENCYID, STATELOCAL)
 );
 
--- REFERRALCONTACT: Mapping/Mappings.2.vb
+-- REFERRALCONTACT: Mapping/Mappings.ReferralsAndRiskFactors.vb
 CREATE TABLE REFERRALCONTACT (
     STATEWICID varchar(8) NOT NULL,
     REFERRALDATE datetime NOT NULL,
@@ -6734,7 +6734,7 @@ CREATE TABLE REFERRALCONTACT (
     PRIMARY KEY (STATEWICID, REFERRALDATE)
 );
 
--- REFERRALCONTACTITEM: Mapping/Mappings.2.vb
+-- REFERRALCONTACTITEM: Mapping/Mappings.ReferralsAndRiskFactors.vb
 CREATE TABLE REFERRALCONTACTITEM (
     STATEWICID varchar(8) NOT NULL,
     REFERRALDATE datetime NOT NULL,
@@ -6760,7 +6760,7 @@ CREATE TABLE RIGHTSESIGN (
     PRIMARY KEY (RIGHTSESIGNID)
 );
 
--- RISKFACTOR: Mapping/Mappings.2.vb
+-- RISKFACTOR: Mapping/Mappings.ReferralsAndRiskFactors.vb
 CREATE TABLE RISKFACTOR (
     CERTIFICATIONID int NOT NULL,
     RISKFACTORID varchar(6) NOT NULL,
@@ -7161,7 +7161,7 @@ CREATE TABLE V_ENROLLEES (
     COUNT int NULL
 );
 
--- V_GETRISKFACTORLISTITEMS: Mapping/Mappings.2.vb (055 ParticipantManager.GetCertRiskFactorsListItems: the folder's
+-- V_GETRISKFACTORLISTITEMS: Mapping/Mappings.ReferralsAndRiskFactors.vb (055 ParticipantManager.GetCertRiskFactorsListItems: the folder's
 -- risk-factor tab (062 ctlRiskFactors), the VOC document). A view: each risk factor of a certification (RISKFACTOR)
 -- with its description, from the reference row of the risk factor's WIC category where there is one.
 CREATE VIEW V_GETRISKFACTORLISTITEMS AS
@@ -7223,7 +7223,7 @@ SELECT m.STATEWICID, m.HOUSEHOLDID, IFNULL(m.FIRSTNAME, '') || ' ' || IFNULL(m.L
 FROM MEMBER m JOIN POSTPARTUM p ON p.STATEWICID = m.STATEWICID
 WHERE p.ACTDELIVDATE IS NOT NULL;
 
--- V_HOWHEARD: Mapping/Mappings.2.vb ReferringAgencyListItemMapping (055 ParticipantManager.GetReferringAgencies: P8
+-- V_HOWHEARD: Mapping/Mappings.ReferralsAndRiskFactors.vb ReferringAgencyListItemMapping (055 ParticipantManager.GetReferringAgencies: P8
 -- state/CAS How Clients Heard About WIC, by agency, clinics and application date). In the product a view: the members
 -- who applied, by agency, clinic, day of application and how their household heard of WIC (dictionary HOWHEARD), with
 -- the agency's and clinic's names.
@@ -7541,7 +7541,7 @@ LEFT JOIN AGENCY a ON a.AGENCYID = m.AGENCYID
 LEFT JOIN REFERENCEDICTIONARY d ON d.CATEGORY = 'TERMREASON' AND d.EXTERNALID = c.CERTTERMREASON
 WHERE c.CERTTERMDATE IS NOT NULL;
 
--- V_QUEUEDINELIGIBILITYNOTICE: Mapping/Mappings.2.vb (055 ParticipantManager.GetIneligibilityNoticeListItems: Generate
+-- V_QUEUEDINELIGIBILITYNOTICE: Mapping/Mappings.ReferralsAndRiskFactors.vb (055 ParticipantManager.GetIneligibilityNoticeListItems: Generate
 -- Documents > Queued Ineligibility Notices, by clinic and the date the notice was queued). A view: each member whose
 -- ineligibility notice is queued, with her latest certification found ineligible (date and reason, dictionary
 -- RSNINELIG), the household's mailing address, telephone and size, her latest income screening's yearly amount and the
@@ -7576,7 +7576,7 @@ CREATE TABLE V_REFERRALS (
     QUANTITY int NULL
 );
 
--- V_REFERRAL_ITEMS: Mapping/Mappings.2.vb (ParticipantManager.GetReferralItems: WicSystemAdmin's program tree, the
+-- V_REFERRAL_ITEMS: Mapping/Mappings.ReferralsAndRiskFactors.vb (ParticipantManager.GetReferralItems: WicSystemAdmin's program tree, the
 -- participant's referrals). In the product a view: each referral program that Programs saves (ParticipantManager
 -- SaveProgram), state, agency or clinic level, with its location and each organization it is offered by. A clinic
 -- program's state program is its agency program's.
@@ -7610,7 +7610,7 @@ LEFT JOIN ORGANIZATION o ON o.ORGANIZATIONID = po.ORGANIZATIONID;
 CREATE TRIGGER V_REFERRAL_ITEMS_DELETE INSTEAD OF DELETE ON V_REFERRAL_ITEMS BEGIN SELECT 1; END;
 CREATE TRIGGER V_REFERRAL_ITEMS_INSERT INSTEAD OF INSERT ON V_REFERRAL_ITEMS BEGIN SELECT 1; END;
 
--- V_REFERRAL_CONTACT_LISTITEMS: Mapping/Mappings.2.vb (the referrals of a participant that the certification review
+-- V_REFERRAL_CONTACT_LISTITEMS: Mapping/Mappings.ReferralsAndRiskFactors.vb (the referrals of a participant that the certification review
 -- counts). In the product a view: each program a referral contact names (REFERRALCONTACTITEM) with the dates of its
 -- contact and the program and organization of V_REFERRAL_ITEMS at the level of the item.
 CREATE VIEW V_REFERRAL_CONTACT_LISTITEMS AS
@@ -7625,7 +7625,7 @@ JOIN REFERRALCONTACT c ON c.STATEWICID = i.STATEWICID AND c.REFERRALDATE = i.REF
 LEFT JOIN V_REFERRAL_ITEMS r ON r.ProgramLevel = i.STATELOCAL AND r.OrganizationId = i.ORGANIZATIONID
      AND (CASE i.STATELOCAL WHEN 'S' THEN r.StateProgramId WHEN 'A' THEN r.AgencyProgramId ELSE r.ClinicProgramId END) = i.PROGRAMID;
 
--- V_REFRRAL: Mapping/Mappings.2.vb (ParticipantManager.GetReferrals: the state office report list's Referrals from WIC to
+-- V_REFRRAL: Mapping/Mappings.ReferralsAndRiskFactors.vb (ParticipantManager.GetReferrals: the state office report list's Referrals from WIC to
 -- Outside Agencies, by agency, clinics and referral dates): each program a referral contact of
 -- the folder's Referrals tab names (REFERRALCONTACTITEM), with the agency and clinic the contact was made at and the
 -- program's name at its level and the levels above it (a clinic program's state program is its agency program's).
