@@ -1,5 +1,5 @@
 ''' <summary>
-''' Typed collection of Organization (the one in Organization.2.vb stays out of the build with the
+''' Typed collection of Organization (the one in Organization.TableMaintVersion.vb stays out of the build with the
 ''' other version of Organization it stands beside).
 ''' </summary>
 <Serializable()>
