@@ -7153,7 +7153,7 @@ CREATE TABLE V_EBTPARTICIPANT_WITH_APPTS (
     EBTCARDPANNBR varchar(20) NULL
 );
 
--- V_ENROLLEES (a view in the product; a table here): Mapping/EnrolleesListItemMapping.2.vb
+-- V_ENROLLEES (a view in the product; a table here): Mapping/EnrolleesListItemMapping.ClassVersion.vb
 CREATE TABLE V_ENROLLEES (
     STATECD varchar(2) NULL,
     COUNTY varchar(30) NULL,
