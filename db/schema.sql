@@ -5783,7 +5783,7 @@ CREATE TABLE FIXEDLOCATION (
     PRIMARY KEY (FIXEDLOCATIONID)
 );
 
--- GOALCONTACT: Mapping/GoalContactMapping.2.vb
+-- GOALCONTACT: Mapping/GoalContactMapping.ClassVersion.vb
 CREATE TABLE GOALCONTACT (
     STATEWICID varchar(8) NOT NULL,
     CONTACTDATE datetime NOT NULL,
