@@ -5840,7 +5840,7 @@ CREATE TABLE GSCONTROL (
     PRIMARY KEY (CERTIFICATIONID)
 );
 
--- HEALTHNOTE: Mapping/HealthnoteMapping.2.vb
+-- HEALTHNOTE: Mapping/HealthnoteMapping.ClassVersion.vb
 CREATE TABLE HEALTHNOTE (
     NOTEID int NOT NULL,
     STATEWICID varchar(8) NULL,
