@@ -9800,8 +9800,8 @@ CREATE TABLE VENDORPRICELIST (
     PRIMARY KEY (VENDORID, PRICELISTDATE)
 );
 
--- VENDORUPCPRICE: a vendor's price of each authorized UPC on its price list (059 VendorManager.4
--- SaveOnlineUPCPriceSurveyResponses, VendorManager.5, VendorManager.7 GetVendorUpcPriceLists); 050
+-- VENDORUPCPRICE: a vendor's price of each authorized UPC on its price list (059 VendorManager.OnlinePriceSurveyResponses
+-- SaveOnlineUPCPriceSurveyResponses, VendorManager.SendOnlineSurveyAndApplication, VendorManager.PriceListsAndStamps GetVendorUpcPriceLists); 050
 -- FoodInstrumentsManager.DeleteUPC refuses to delete a UPC that a row here names.
 CREATE TABLE VENDORUPCPRICE (
     VENDORID varchar(6) NOT NULL,
@@ -10647,7 +10647,7 @@ LEFT JOIN v_Vendor_Addresses ad ON ad.VendorID = v.VENDORID
 LEFT JOIN VENDORLAASSOCIATION la ON la.VENDORID = v.VENDORID AND la.PRIMARYAGENCY = 'Y'
 LEFT JOIN AGENCY ag ON ag.AGENCYID = la.AGENCYID;
 
--- V_STATE_REGISTRATION_LISTING: Mapping/StateRegistrationListItemMapping.vb (059 VendorManager.17
+-- V_STATE_REGISTRATION_LISTING: Mapping/StateRegistrationListItemMapping.vb (059 VendorManager.ReportListsAndInventoryAudit
 -- GetStateRegistrationListItems, the rows enrolled before the month's first day; 040 Vendor Reports > Monthly State
 -- Registration Listing and Summary): each vendor with its physical address (v_Vendor_Addresses), each of its local
 -- agencies (VENDORLAASSOCIATION), its status and peer group, its authorization date as its enrollment date and its
