@@ -172,7 +172,7 @@ Namespace Global.WicServicesStandIn
                        Not Answers.XmlSerialized.Contains(service & "." & operation) AndAlso
                        Not Answers.PlainText.Contains(service & "." & operation) Then
                         Dim xml As String = Nothing
-                        Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(CObj(result), xml)
+                        Call New DRALENIA.BPDS.DataAccess.Translator().WriteXMLResponse(result, xml)
                         result = xml
                     End If
                     WriteElement(writer, operation & "Result", ns, ToWire(result, wire), wire)
