@@ -116,7 +116,7 @@ Friend Class ColInfo
             Case &H3B, &H3E, FLTN : Return New ColInfo(FLTN, 8)
             Case &H3A, &H3D, DATETIMN, &H28, &H2A, &H2B : Return New ColInfo(DATETIMN, 8)
             Case GUID : Return New ColInfo(GUID, 16)
-            Case &HA5, &HAD, &H22 : Return New ColInfo(VARBINARY, If(t.Size < 0 OrElse t.Tds = &H22, -1, 8000))
+            Case VARBINARY, &HAD, &H22 : Return New ColInfo(VARBINARY, If(t.Size < 0 OrElse t.Tds = &H22, -1, 8000))
         End Select
         Return New ColInfo(NVARCHAR, If(t.Size < 0 OrElse t.Tds = &H23 OrElse t.Tds = &H63, -1, 8000))
     End Function
