@@ -611,8 +611,8 @@ Friend Module TSql
                                             last = MatchParen(L, nx)
                                             lim = Join(L.GetRange(nx, last - nx + 1))
                                         End If
-                                        Dim p2 As Integer = NextSig(L, last)
-                                        If p2 < L.Count AndAlso L(p2).Isw("PERCENT") Then last = p2
+                                        Dim percentAt As Integer = NextSig(L, last)
+                                        If percentAt < L.Count AndAlso L(percentAt).Isw("PERCENT") Then last = percentAt
                                         L.RemoveRange(i, last - i + 1)
                                         limits.Add(New KeyValuePair(Of Integer, String)(depth, lim))
                                         Continue While
@@ -659,10 +659,10 @@ Friend Module TSql
         If fitSet.Count > 0 Then
             ' SQL Server drops the trailing blanks of a text that do not fit its char(n)/varchar(n) column ('1 ' into
             ' varchar(1) is stored '1'; other text too long stays whole here): a trigger after each insert and update does so.
-            Dim tk As Integer = L.FindIndex(Function(x) x.Isw("TABLE"))
-            Dim tn As String = L(NextSig(L, tk)).Text, temp As String = If(L.Take(tk).Any(Function(x) x.Text.Trim().ToUpperInvariant() = "TEMP"), "TEMP ", "")
+            Dim tableAt As Integer = L.FindIndex(Function(x) x.Isw("TABLE"))
+            Dim tn As String = L(NextSig(L, tableAt)).Text, temp As String = If(L.Take(tableAt).Any(Function(x) x.Text.Trim().ToUpperInvariant() = "TEMP"), "TEMP ", "")
             For Each ev In {"INSERT", "UPDATE"}
-                seqRow &= "; CREATE " & temp & "TRIGGER """ & L(NextSig(L, tk)).Name.Replace("""", """""") & "_fit_" & ev & """ AFTER " & ev & " ON " & tn &
+                seqRow &= "; CREATE " & temp & "TRIGGER """ & L(NextSig(L, tableAt)).Name.Replace("""", """""") & "_fit_" & ev & """ AFTER " & ev & " ON " & tn &
                     " WHEN " & String.Join(" OR ", fitWhen) & " BEGIN UPDATE " & tn & " SET " & String.Join(", ", fitSet) & " WHERE rowid = NEW.rowid; END"
             Next
         End If
