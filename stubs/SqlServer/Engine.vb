@@ -59,7 +59,7 @@ Friend Class Engine
     Private decimalColumns As HashSet(Of String)
     Private current As New Scope
     ''' <summary>Each view's columns written CAST(... AS bit/decimal/numeric), with their types; read from sqlite_master when first needed.</summary>
-    Private viewBits As Dictionary(Of String, Dictionary(Of String, String))
+    Private viewCasts As Dictionary(Of String, Dictionary(Of String, String))
 
     Public Sub New(ByVal conn As SqliteConnection, ByVal dbName As String)
         Me.Conn = conn
@@ -400,7 +400,7 @@ Friend Class Engine
         Dim rows As New List(Of Object())
         Dim sql As String = TSql.Rewrite(toks, Me)
         If sql.TrimStart().StartsWith("CREATE", StringComparison.OrdinalIgnoreCase) Then textColumns = Nothing   ' SELECT ... INTO
-        If TSql.FirstWord(toks) = "CREATE" OrElse TSql.FirstWord(toks) = "DROP" OrElse TSql.FirstWord(toks) = "ALTER" Then viewBits = Nothing
+        If TSql.FirstWord(toks) = "CREATE" OrElse TSql.FirstWord(toks) = "DROP" OrElse TSql.FirstWord(toks) = "ALTER" Then viewCasts = Nothing
         Using cmd = MakeCommand(sql, toks, sc)
             Dim r As SqliteDataReader
             Try
@@ -441,11 +441,11 @@ Friend Class Engine
                     Next
                     rows.Add(vals)
                 End While
-                Dim bits As Dictionary(Of String, String) = CastColumns(TSql.Tokenize(sql))
+                Dim casts As Dictionary(Of String, String) = CastColumns(TSql.Tokenize(sql))
                 cols = New List(Of ColInfo)
                 For k = 0 To n - 1
                     Dim kk As Integer = k
-                    If String.IsNullOrEmpty(decls(k)) AndAlso names(k) <> "" AndAlso bits.ContainsKey(names(k)) Then decls(k) = bits(names(k))
+                    If String.IsNullOrEmpty(decls(k)) AndAlso names(k) <> "" AndAlso casts.ContainsKey(names(k)) Then decls(k) = casts(names(k))
                     cols.Add(ColInfo.ForColumn(names(k), decls(k), rows.Select(Function(x) x(kk))))
                 Next
             End Using
@@ -464,20 +464,20 @@ Friend Class Engine
     ''' <summary>The columns a query's own select list, or a view it reads, writes CAST(... AS bit/decimal/numeric), with their types.</summary>
     Private Function CastColumns(ByVal L As List(Of Tok)) As Dictionary(Of String, String)
         Dim r As Dictionary(Of String, String) = TSql.CastColumns(L)
-        If viewBits Is Nothing Then
-            viewBits = New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
+        If viewCasts Is Nothing Then
+            viewCasts = New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
             Using cmd As New SqliteCommand("SELECT name, sql FROM sqlite_master WHERE type = 'view'", Conn)
                 Using rd = cmd.ExecuteReader()
                     While rd.Read()
                         Dim b = TSql.CastColumns(TSql.Tokenize(rd.GetString(1)))
-                        If b.Count > 0 Then viewBits(rd.GetString(0)) = b
+                        If b.Count > 0 Then viewCasts(rd.GetString(0)) = b
                     End While
                 End Using
             End Using
         End If
         For Each t In L.Where(Function(x) x.IsName)
             Dim b As Dictionary(Of String, String) = Nothing
-            If viewBits.TryGetValue(t.Name, b) Then b.ToList().ForEach(Sub(kv) r(kv.Key) = kv.Value)
+            If viewCasts.TryGetValue(t.Name, b) Then b.ToList().ForEach(Sub(kv) r(kv.Key) = kv.Value)
         Next
         Return r
     End Function
