@@ -104,7 +104,7 @@ Public Class frmFinancialAccount
         Dim index As Integer
 
         For index = 0 To mFundFinancialAccounts.Count - 1
-            If CType(mFundFinancialAccounts(index), FundFinancialAccount).FundId = fundId Then
+            If mFundFinancialAccounts(index).FundId = fundId Then
                 Return index
             End If
         Next
