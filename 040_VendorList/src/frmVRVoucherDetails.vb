@@ -215,7 +215,7 @@ Public Class frmVRVoucherDetails
     Private Sub btnEditItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditItem.Click
         If dgvItems.CurrentRow Is Nothing Then Exit Sub
 
-        Dim item As VoucherDetailItem = CType(mVoucherDetailItems.Item(dgvItems.CurrentRow.Index), VoucherDetailItem)
+        Dim item As VoucherDetailItem = mVoucherDetailItems.Item(dgvItems.CurrentRow.Index)
         Dim frmItem As New frmVRVoucherItem
         Try
             frmItem.FoodDistributionItemDesc = item.Description
