@@ -7,9 +7,9 @@ Public Class Shortcuts
     Inherits List(Of Shortcut)
 
     Public Shared Function Load(ByVal filename As String) As Shortcuts
-        Dim x As New System.Xml.Serialization.XmlSerializer(GetType(Shortcuts))
-        Using str As New System.IO.StreamReader(filename)
-            Return CType(x.Deserialize(str), Shortcuts)
+        Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(Shortcuts))
+        Using reader As New System.IO.StreamReader(filename)
+            Return CType(serializer.Deserialize(reader), Shortcuts)
         End Using
     End Function
 
