@@ -158,7 +158,7 @@ Public Class frmOrganization
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        Dim trnslt As New DRALENIA.BPDS.DataAccess.Translator
+        Dim translator As New DRALENIA.BPDS.DataAccess.Translator
         Dim strBuf As String = String.Empty
         Dim savedOrganization As New WIC.Participant.Organization
         Me.Cursor = Cursors.WaitCursor
@@ -167,8 +167,8 @@ Public Class frmOrganization
             Verify()
             OnGetControlValues()
 
-            trnslt.toXML(mOrganization, strBuf)
-            trnslt.fromXML(WIC.ServiceAgents.ServiceInstance.ParticipantServices.SaveOrganization(strBuf), savedOrganization)
+            translator.toXML(mOrganization, strBuf)
+            translator.fromXML(WIC.ServiceAgents.ServiceInstance.ParticipantServices.SaveOrganization(strBuf), savedOrganization)
             mOrganization = savedOrganization
             UpdateList()
 
