@@ -24,7 +24,7 @@ Partial Public Class FoodInstrumentsManager
 
             For Each issuance As FoodInstrumentIssuance In foodInstrumentIssuances
                 Dim complianceBuyId As Integer = issuance.ComplianceBuyId
-                If complianceBuyId = 0 AndAlso issuance.FoodInstrumentSets.Count > 0 Then complianceBuyId = CType(issuance.FoodInstrumentSets(0), FoodInstrumentSet).ComplianceBuyID
+                If complianceBuyId = 0 AndAlso issuance.FoodInstrumentSets.Count > 0 Then complianceBuyId = issuance.FoodInstrumentSets(0).ComplianceBuyID
 
                 For Each fiSet As FoodInstrumentSet In issuance.FoodInstrumentSets
                     fiSet.CompressCheckItems()
