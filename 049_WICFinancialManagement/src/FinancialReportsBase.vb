@@ -218,7 +218,7 @@ Public MustInherit Class FinancialReportsBase
         mMonthStartDate = WIC.Common.Utilities.GetMonthStartDate(mSelectedYearMonth)
         mMonthEndDate = DateSerial(Year(mMonthStartDate), Month(mMonthStartDate) + 1, 0)
 
-        If mSelectedYearMonth < WIC.Common.Utilities.GetYearMonth(mProcessControl.CloseMonthEndDate).ToString Then
+        If mSelectedYearMonth < WIC.Common.Utilities.GetYearMonth(mProcessControl.CloseMonthEndDate) Then
             mCloseoutYearMonth = mSelectedYearMonth
             mPriorYearMonth = WIC.Common.Utilities.GetYearMonth(mMonthStartDate.AddMonths(1))
             mCurrentYearMonth = WIC.Common.Utilities.GetYearMonth(mMonthStartDate.AddMonths(2))
