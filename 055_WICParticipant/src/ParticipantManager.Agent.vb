@@ -429,14 +429,6 @@ Partial Public Class ParticipantManager
 
 #Region "EBT Pending Households"
 
-    ' The EBTIssuanceReturnCode values ResolveEBTPending gives back; its callers test them as Success,
-    ' ProcedureError (no EBT account), CommunicationError, DTError and UnknownError.
-    Private Const EbtResolved As Integer = 0
-    Private Const EbtCommunicationError As Integer = 1
-    Private Const EbtDTError As Integer = 2
-    Private Const EbtUnknownError As Integer = 3
-    Private Const EbtNoAccount As Integer = 4
-
     ''' <summary>
     ''' The households with issuances or voids pending at the EBT processor (EBTPENDING_HOUSEHOLDS), oldest first:
     ''' only those of compliance buys (COMPLIANCEBUY) when IsComplianceBuy, else only those of participants. Columns
@@ -478,7 +470,7 @@ Partial Public Class ParticipantManager
         Try
             sqlCommand = CreateEbtPendingCommand("SELECT COUNT(*) FROM HOUSEHOLD WHERE HOUSEHOLDID = @householdId AND COALESCE(EBTPRIMARYCARDHOLDERID, '') <> ''")
             sqlCommand.Parameters.AddWithValue("@householdId", If(householdID, String.Empty))
-            If CInt(sqlCommand.ExecuteScalar()) = 0 Then Return CType(EbtNoAccount, WIC.Common.Utilities.EBTIssuanceReturnCode)
+            If CInt(sqlCommand.ExecuteScalar()) = 0 Then Return WIC.Common.Utilities.EBTIssuanceReturnCode.ProcedureError
             sqlCommand.Dispose()
 
             sqlCommand = CreateEbtPendingCommand(
@@ -507,14 +499,14 @@ Partial Public Class ParticipantManager
                 Case returnCode = "0000"
                     MovePendingIssuance(setId)
                 Case returnCode = String.Empty, returnCode = "DT04", returnCode = "DT99"
-                    Return CType(EbtCommunicationError, WIC.Common.Utilities.EBTIssuanceReturnCode)
+                    Return WIC.Common.Utilities.EBTIssuanceReturnCode.CommunicationError
                 Case returnCode.StartsWith("DT")
-                    Return CType(EbtDTError, WIC.Common.Utilities.EBTIssuanceReturnCode)
+                    Return WIC.Common.Utilities.EBTIssuanceReturnCode.DTError
                 Case Else
-                    Return CType(EbtUnknownError, WIC.Common.Utilities.EBTIssuanceReturnCode)
+                    Return WIC.Common.Utilities.EBTIssuanceReturnCode.UnknownError
             End Select
         Next
-        Return CType(EbtResolved, WIC.Common.Utilities.EBTIssuanceReturnCode)
+        Return WIC.Common.Utilities.EBTIssuanceReturnCode.Success
     End Function
 
     ''' <summary>
