@@ -75,11 +75,11 @@ Public Class ctlCertificationHistory
     ''' <summary>
     ''' This method enables/disables the controls
     ''' </summary>
-    ''' <param name="isDisabled">Boolean value that determines if the controls needs to be disabled</param>
+    ''' <param name="enable">Boolean value that determines if the controls are enabled</param>
     ''' <remarks></remarks>
-    Public Overrides Sub EnableControls(ByVal isDisabled As Boolean)
+    Public Overrides Sub EnableControls(ByVal enable As Boolean)
         Try
-            ' The button is disabled whatever isDisabled is. Only selecting a certification or
+            ' The button is disabled whatever enable is. Only selecting a certification or
             ' mid-certification node turns it back on.
             btnShowDetails.Enabled = False
         Catch ex As Exception

@@ -81,61 +81,61 @@ Partial Public Class ctlDemographics
     ''' The argument is assigned straight to each Enabled property. Passing True enables the
     ''' controls and passing False disables them.
     ''' </summary>
-    Public Overrides Sub EnableControls(ByVal isDisabled As Boolean)
+    Public Overrides Sub EnableControls(ByVal enable As Boolean)
         Try
 
-            Me.chkBatchIssuance.Enabled = isDisabled
-            Me.ucboGender.Enabled = isDisabled
-            Me.txtLastName.Enabled = isDisabled
-            Me.txtFirstName.Enabled = isDisabled
-            Me.txtMI.Enabled = isDisabled
-            Me.txtEmail.Enabled = isDisabled
-            Me.ucboResidencyProof.Enabled = isDisabled
-            Me.cboWICStatus.Enabled = isDisabled
-            Me.uccDateOfBirth.Enabled = isDisabled
-            Me.umeSocialSecurityNumber.Enabled = isDisabled
-            Me.cboFixedNighttimeLocation.Enabled = isDisabled
-            Me.txtMaidenLast.Enabled = isDisabled
-            Me.txtMaidenFirst.Enabled = isDisabled
-            Me.txtMotherMI.Enabled = isDisabled
+            Me.chkBatchIssuance.Enabled = enable
+            Me.ucboGender.Enabled = enable
+            Me.txtLastName.Enabled = enable
+            Me.txtFirstName.Enabled = enable
+            Me.txtMI.Enabled = enable
+            Me.txtEmail.Enabled = enable
+            Me.ucboResidencyProof.Enabled = enable
+            Me.cboWICStatus.Enabled = enable
+            Me.uccDateOfBirth.Enabled = enable
+            Me.umeSocialSecurityNumber.Enabled = enable
+            Me.cboFixedNighttimeLocation.Enabled = enable
+            Me.txtMaidenLast.Enabled = enable
+            Me.txtMaidenFirst.Enabled = enable
+            Me.txtMotherMI.Enabled = enable
             ' When the service site can issue EBT, the assigned clinic stays locked whatever
             ' argument is passed. When mServiceSite is Nothing, the clinic follows the
             ' argument like the other fields.
             If Not Me.mServiceSite Is Nothing AndAlso Me.mServiceSite.CanIssueEbt Then
                 Me.cboClinicAssigned.Enabled = False
             Else
-                Me.cboClinicAssigned.Enabled = isDisabled
+                Me.cboClinicAssigned.Enabled = enable
             End If
-            Me.cboResource.Enabled = isDisabled
-            Me.ucboIDProof.Enabled = isDisabled
-            Me.umeTelephone1.Enabled = isDisabled
-            Me.umeTelephone2.Enabled = isDisabled
-            Me.chkHomeless.Enabled = isDisabled
-            Me.uccDateVerify.Enabled = isDisabled
-            Me.txtResidenceAddress.Enabled = isDisabled
-            Me.chkMigrant.Enabled = isDisabled
-            Me.umeResidenceState.Enabled = isDisabled
-            Me.cboResidenceCounty.Enabled = isDisabled
-            Me.cboResidenceCity.Enabled = isDisabled
-            Me.umeResidenceZip.Enabled = isDisabled
-            Me.txtMailAddress.Enabled = isDisabled
-            Me.txtMailCity.Enabled = isDisabled
-            Me.umeMailState.Enabled = isDisabled
-            Me.umeMailZip.Enabled = isDisabled
-            Me.umeTelephone1.Enabled = isDisabled
-            Me.txtComment1.Enabled = isDisabled
-            Me.umeTelephone2.Enabled = isDisabled
-            Me.txtComment2.Enabled = isDisabled
-            Me.chkLivingWithFosterParents.Enabled = isDisabled
-            Me.btnSameAsResidence.Enabled = isDisabled
-            Me.btnCopyDemographics.Enabled = isDisabled
-            Me.btnInitialContact.Enabled = isDisabled
-            Me.ucboHowHeardWic.Enabled = isDisabled
-            Me.ucboDisability.Enabled = isDisabled
-            Me.ucboInsuranceType.Enabled = isDisabled
-            Me.ucboMedicalHomeType.Enabled = isDisabled
-            Me.ucboMedicalClinic.Enabled = isDisabled
-            Me.ucboMedicalProvider.Enabled = isDisabled
+            Me.cboResource.Enabled = enable
+            Me.ucboIDProof.Enabled = enable
+            Me.umeTelephone1.Enabled = enable
+            Me.umeTelephone2.Enabled = enable
+            Me.chkHomeless.Enabled = enable
+            Me.uccDateVerify.Enabled = enable
+            Me.txtResidenceAddress.Enabled = enable
+            Me.chkMigrant.Enabled = enable
+            Me.umeResidenceState.Enabled = enable
+            Me.cboResidenceCounty.Enabled = enable
+            Me.cboResidenceCity.Enabled = enable
+            Me.umeResidenceZip.Enabled = enable
+            Me.txtMailAddress.Enabled = enable
+            Me.txtMailCity.Enabled = enable
+            Me.umeMailState.Enabled = enable
+            Me.umeMailZip.Enabled = enable
+            Me.umeTelephone1.Enabled = enable
+            Me.txtComment1.Enabled = enable
+            Me.umeTelephone2.Enabled = enable
+            Me.txtComment2.Enabled = enable
+            Me.chkLivingWithFosterParents.Enabled = enable
+            Me.btnSameAsResidence.Enabled = enable
+            Me.btnCopyDemographics.Enabled = enable
+            Me.btnInitialContact.Enabled = enable
+            Me.ucboHowHeardWic.Enabled = enable
+            Me.ucboDisability.Enabled = enable
+            Me.ucboInsuranceType.Enabled = enable
+            Me.ucboMedicalHomeType.Enabled = enable
+            Me.ucboMedicalClinic.Enabled = enable
+            Me.ucboMedicalProvider.Enabled = enable
             ' This reads the Enabled value that was just assigned, so it has to stay after
             ' that assignment. The clinic list is drawn by its owner only while it is enabled
             ' and falls back to normal drawing when it is disabled.
@@ -152,44 +152,44 @@ Partial Public Class ctlDemographics
                 Me.ucboMedicalProvider.DrawMode = DrawMode.Normal
             End If
 
-            Me.lstHardship.Enabled = isDisabled
-            Me.ucboCorrespondencePreference.Enabled = isDisabled
-            Me.ucboLanguage1.Enabled = isDisabled
-            Me.ucboLanguage2.Enabled = isDisabled
-            Me.ucboMaritalStatus.Enabled = isDisabled
-            Me.ucboEducationLevel.Enabled = isDisabled
-            Me.ucboRegisterToVote.Enabled = isDisabled
-            Me.chkNeedInterpreter.Enabled = isDisabled
-            Me.txtAuthRepFirst.Enabled = isDisabled
-            Me.txtAuthRepLast.Enabled = isDisabled
-            Me.txtAuthRepMI.Enabled = isDisabled
-            Me.ucboRelationshipRepresentative.Enabled = isDisabled
-            Me.ucboRelationshipAltRepresentative1.Enabled = isDisabled
-            Me.ucboRelationshipAltRepresentative2.Enabled = isDisabled
-            Me.txtAltAuthRepFirst.Enabled = isDisabled
-            Me.txtAltAuthRepLast.Enabled = isDisabled
-            Me.txtAltAuthRepMI.Enabled = isDisabled
-            Me.txtProxyFirst.Enabled = isDisabled
-            Me.txtProxyLast.Enabled = isDisabled
-            Me.txtProxyMI.Enabled = isDisabled
-            Me.cboMedicalHome.Enabled = isDisabled
-            Me.chkLanguage1Read.Enabled = isDisabled
-            Me.chkLanguage1Spoken.Enabled = isDisabled
-            Me.chkLanguage2Read.Enabled = isDisabled
-            Me.chkLanguage2Spoken.Enabled = isDisabled
-            Me.cboLocalUseAnswer1.Enabled = isDisabled
-            Me.cboLocalUseAnswer2.Enabled = isDisabled
-            Me.cboLocalUseAnswer3.Enabled = isDisabled
-            Me.cboLocalUseAnswer4.Enabled = isDisabled
-            Me.cboLocalUseAnswer5.Enabled = isDisabled
-            Me.cboLocalUseAnswer6.Enabled = isDisabled
-            Me.cboStateUseAnswer1.Enabled = isDisabled
-            Me.cboStateUseAnswer2.Enabled = isDisabled
-            Me.cboStateUseAnswer3.Enabled = isDisabled
-            Me.cboStateUseAnswer4.Enabled = isDisabled
-            Me.cboStateUseAnswer5.Enabled = isDisabled
-            Me.cboStateUseAnswer6.Enabled = isDisabled
-            Me.txtMedicaidID.Enabled = isDisabled
+            Me.lstHardship.Enabled = enable
+            Me.ucboCorrespondencePreference.Enabled = enable
+            Me.ucboLanguage1.Enabled = enable
+            Me.ucboLanguage2.Enabled = enable
+            Me.ucboMaritalStatus.Enabled = enable
+            Me.ucboEducationLevel.Enabled = enable
+            Me.ucboRegisterToVote.Enabled = enable
+            Me.chkNeedInterpreter.Enabled = enable
+            Me.txtAuthRepFirst.Enabled = enable
+            Me.txtAuthRepLast.Enabled = enable
+            Me.txtAuthRepMI.Enabled = enable
+            Me.ucboRelationshipRepresentative.Enabled = enable
+            Me.ucboRelationshipAltRepresentative1.Enabled = enable
+            Me.ucboRelationshipAltRepresentative2.Enabled = enable
+            Me.txtAltAuthRepFirst.Enabled = enable
+            Me.txtAltAuthRepLast.Enabled = enable
+            Me.txtAltAuthRepMI.Enabled = enable
+            Me.txtProxyFirst.Enabled = enable
+            Me.txtProxyLast.Enabled = enable
+            Me.txtProxyMI.Enabled = enable
+            Me.cboMedicalHome.Enabled = enable
+            Me.chkLanguage1Read.Enabled = enable
+            Me.chkLanguage1Spoken.Enabled = enable
+            Me.chkLanguage2Read.Enabled = enable
+            Me.chkLanguage2Spoken.Enabled = enable
+            Me.cboLocalUseAnswer1.Enabled = enable
+            Me.cboLocalUseAnswer2.Enabled = enable
+            Me.cboLocalUseAnswer3.Enabled = enable
+            Me.cboLocalUseAnswer4.Enabled = enable
+            Me.cboLocalUseAnswer5.Enabled = enable
+            Me.cboLocalUseAnswer6.Enabled = enable
+            Me.cboStateUseAnswer1.Enabled = enable
+            Me.cboStateUseAnswer2.Enabled = enable
+            Me.cboStateUseAnswer3.Enabled = enable
+            Me.cboStateUseAnswer4.Enabled = enable
+            Me.cboStateUseAnswer5.Enabled = enable
+            Me.cboStateUseAnswer6.Enabled = enable
+            Me.txtMedicaidID.Enabled = enable
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         End Try

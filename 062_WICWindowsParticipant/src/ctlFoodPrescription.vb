@@ -83,10 +83,10 @@ Public Class ctlFoodPrescription
         LoadPrescriptions()
     End Sub
 
-    Public Overrides Sub EnableControls(ByVal isDisabled As Boolean)
-        MyBase.EnableControls(isDisabled)
-        btnAdd.Enabled = isDisabled AndAlso Not IsViewOnly
-        btnEdit.Enabled = isDisabled AndAlso Not IsViewOnly AndAlso dgvPrescriptions.SelectedRows.Count > 0
+    Public Overrides Sub EnableControls(ByVal enable As Boolean)
+        MyBase.EnableControls(enable)
+        btnAdd.Enabled = enable AndAlso Not IsViewOnly
+        btnEdit.Enabled = enable AndAlso Not IsViewOnly AndAlso dgvPrescriptions.SelectedRows.Count > 0
     End Sub
 
     ''' <summary>

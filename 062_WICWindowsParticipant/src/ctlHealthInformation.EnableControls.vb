@@ -417,7 +417,7 @@ Partial Public Class ctlHealthInformation
     ''' <summary>
     ''' Each control's Enabled takes the passed value directly, so True enables the fields.
     ''' </summary>
-    Public Overrides Sub EnableControls(ByVal isDisabled As Boolean)
+    Public Overrides Sub EnableControls(ByVal enable As Boolean)
 
         Try
             ' Header
@@ -425,89 +425,89 @@ Partial Public Class ctlHealthInformation
             btnInfantsBornFromThisPregnancy.Enabled = True
 
             ' Participant Info
-            uccMotherBirthDate.Enabled = isDisabled
-            chkMotherOnWic.Enabled = isDisabled
-            radEverBreastFedNo.Enabled = isDisabled
-            radEverBreastFedYes.Enabled = isDisabled
-            radEverBreastFedUnknown.Enabled = isDisabled
-            lstBreastfeedReasonsStopped.Enabled = isDisabled
+            uccMotherBirthDate.Enabled = enable
+            chkMotherOnWic.Enabled = enable
+            radEverBreastFedNo.Enabled = enable
+            radEverBreastFedYes.Enabled = enable
+            radEverBreastFedUnknown.Enabled = enable
+            lstBreastfeedReasonsStopped.Enabled = enable
 
-            uccBreastfeedEndDate.Enabled = isDisabled
-            uccBreastfeedStartDate.Enabled = isDisabled
-            uccDateBreastfeedingVerified.Enabled = isDisabled
-            uccDateSolidsWereIntroduced.Enabled = isDisabled
-            uccDateSupplementalFeedingBegan.Enabled = isDisabled
-            btnLinkedParticipant.Enabled = isDisabled
+            uccBreastfeedEndDate.Enabled = enable
+            uccBreastfeedStartDate.Enabled = enable
+            uccDateBreastfeedingVerified.Enabled = enable
+            uccDateSolidsWereIntroduced.Enabled = enable
+            uccDateSupplementalFeedingBegan.Enabled = enable
+            btnLinkedParticipant.Enabled = enable
 
 
             ' Pregnancy Section
-            chkExpectingMultipleBirths.Enabled = isDisabled
-            chkPlanedCSection.Enabled = isDisabled
-            chkHasNotYetReceivedPrenatalCare.Enabled = isDisabled
-            chkHypertensionP.Enabled = isDisabled
+            chkExpectingMultipleBirths.Enabled = enable
+            chkPlanedCSection.Enabled = enable
+            chkHasNotYetReceivedPrenatalCare.Enabled = enable
+            chkHypertensionP.Enabled = enable
             ' Only disable, but still allow UI to decide if should be enabled for the two controls
             ' When LA or HQ is the starting user
-            If isDisabled = False Then
+            If enable = False Then
                 ' On False the two currently-breastfeeding checkboxes are not forced off;
                 ' EnablePregnantCurrentlyBFControls sets them instead.
                 EnablePregnantCurrentlyBFControls()
             Else
-                chkCurrentlyBFInfantPregnancy.Enabled = isDisabled
+                chkCurrentlyBFInfantPregnancy.Enabled = enable
 
-                chkCurrentlyBFChildPregnancy.Enabled = isDisabled
+                chkCurrentlyBFChildPregnancy.Enabled = enable
 
             End If
 
-            chkDiabetesMellitusP.Enabled = isDisabled
-            chkGestationalDiabetesP.Enabled = isDisabled
-            umePrePregnancyWeight.Enabled = isDisabled
-            umePrePregnancyHeight.Enabled = isDisabled
-            umeDatePrenatalCareBegan.Enabled = isDisabled
-            umeNumberOfPregnancies.Enabled = isDisabled
-            umeNumberOfLiveBirths.Enabled = isDisabled
-            umeNumberOfWicPregnancies.Enabled = isDisabled
-            umeNumOfPrevPreg20OrMoreWeeks.Enabled = isDisabled
-            umeLastPregnancyEnded.Enabled = isDisabled
-            cboMultivitaminPriorToPreg.Enabled = isDisabled
-            cboMultivitaminDuringPreg.Enabled = isDisabled
-            umeCigsPerDay3MonthsPPreg.Enabled = isDisabled
-            umeCigarettesPerDayCurrent.Enabled = isDisabled
-            cboSmokingChange.Enabled = isDisabled
-            umeAlcDrinksPerWeek3Months.Enabled = isDisabled
-            umeAlcDrinksPerWeekCurrent.Enabled = isDisabled
+            chkDiabetesMellitusP.Enabled = enable
+            chkGestationalDiabetesP.Enabled = enable
+            umePrePregnancyWeight.Enabled = enable
+            umePrePregnancyHeight.Enabled = enable
+            umeDatePrenatalCareBegan.Enabled = enable
+            umeNumberOfPregnancies.Enabled = enable
+            umeNumberOfLiveBirths.Enabled = enable
+            umeNumberOfWicPregnancies.Enabled = enable
+            umeNumOfPrevPreg20OrMoreWeeks.Enabled = enable
+            umeLastPregnancyEnded.Enabled = enable
+            cboMultivitaminPriorToPreg.Enabled = enable
+            cboMultivitaminDuringPreg.Enabled = enable
+            umeCigsPerDay3MonthsPPreg.Enabled = enable
+            umeCigarettesPerDayCurrent.Enabled = enable
+            cboSmokingChange.Enabled = enable
+            umeAlcDrinksPerWeek3Months.Enabled = enable
+            umeAlcDrinksPerWeekCurrent.Enabled = enable
 
-            chkLowBirthWeight.Enabled = isDisabled
-            chkPrematureBirth.Enabled = isDisabled
-            chkFetalOrNeonatalLoss.Enabled = isDisabled
-            chkHistoryOfGestationalDiabetesP.Enabled = isDisabled
-            chkHistoryOfPreeclampsiaP.Enabled = isDisabled
-            umeWeightGained.Enabled = isDisabled
-            umeWeightAtDelivery.Enabled = isDisabled
-            chkCSectionDelivery.Enabled = isDisabled
+            chkLowBirthWeight.Enabled = enable
+            chkPrematureBirth.Enabled = enable
+            chkFetalOrNeonatalLoss.Enabled = enable
+            chkHistoryOfGestationalDiabetesP.Enabled = enable
+            chkHistoryOfPreeclampsiaP.Enabled = enable
+            umeWeightGained.Enabled = enable
+            umeWeightAtDelivery.Enabled = enable
+            chkCSectionDelivery.Enabled = enable
 
-            umeDatePrenatalCareBeganPP.Enabled = isDisabled
-            uccActualDeliveryDate.Enabled = isDisabled
-            uccHospitalDischargeDate.Enabled = isDisabled
-            cboBirthingFacility.Enabled = isDisabled
-            chkDiabetesMellitusPP.Enabled = isDisabled
-            chkHypertensionPP.Enabled = isDisabled
-            chkOnWicDuringPregnancy.Enabled = isDisabled
-            chkDidNotRecPrenatalCarePP.Enabled = isDisabled
-            umeCigaretteUsagePerDay3MonthsPriorToPregnancyPP.Enabled = isDisabled
-            umeCurrentCigarettesPerDayPP.Enabled = isDisabled
-            cboSmokingChangePP.Enabled = isDisabled
-            umeAlcDrinksPerWeek3MonthsPP.Enabled = isDisabled
-            umeAlcDrinksPerWeekCurrentPP.Enabled = isDisabled
+            umeDatePrenatalCareBeganPP.Enabled = enable
+            uccActualDeliveryDate.Enabled = enable
+            uccHospitalDischargeDate.Enabled = enable
+            cboBirthingFacility.Enabled = enable
+            chkDiabetesMellitusPP.Enabled = enable
+            chkHypertensionPP.Enabled = enable
+            chkOnWicDuringPregnancy.Enabled = enable
+            chkDidNotRecPrenatalCarePP.Enabled = enable
+            umeCigaretteUsagePerDay3MonthsPriorToPregnancyPP.Enabled = enable
+            umeCurrentCigarettesPerDayPP.Enabled = enable
+            cboSmokingChangePP.Enabled = enable
+            umeAlcDrinksPerWeek3MonthsPP.Enabled = enable
+            umeAlcDrinksPerWeekCurrentPP.Enabled = enable
 
-            chkLowBirthWeightPP.Enabled = isDisabled
-            chkPrematureBirthPP.Enabled = isDisabled
-            chkFetalOrNeonatalLossPP.Enabled = isDisabled
-            chkMultiFetalGestationPP.Enabled = isDisabled
-            chkHistoryOfGestationalDiabetesPP.Enabled = isDisabled
-            chkHistoryOfPreeclampsiaPP.Enabled = isDisabled
+            chkLowBirthWeightPP.Enabled = enable
+            chkPrematureBirthPP.Enabled = enable
+            chkFetalOrNeonatalLossPP.Enabled = enable
+            chkMultiFetalGestationPP.Enabled = enable
+            chkHistoryOfGestationalDiabetesPP.Enabled = enable
+            chkHistoryOfPreeclampsiaPP.Enabled = enable
 
-            uccExpectedDeliveryDate.Enabled = isDisabled
-            uccLMPStartDate.Enabled = isDisabled
+            uccExpectedDeliveryDate.Enabled = enable
+            uccLMPStartDate.Enabled = enable
 
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)

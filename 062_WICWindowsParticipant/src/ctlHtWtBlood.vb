@@ -83,9 +83,9 @@ Public Class ctlHtWtBlood
         btnGrowthGrid.Enabled = True
     End Sub
 
-    Public Overrides Sub EnableControls(ByVal isDisabled As Boolean)
-        MyBase.EnableControls(isDisabled)
-        mEnabled = isDisabled
+    Public Overrides Sub EnableControls(ByVal enable As Boolean)
+        MyBase.EnableControls(enable)
+        mEnabled = enable
         SetButtons()
     End Sub
 

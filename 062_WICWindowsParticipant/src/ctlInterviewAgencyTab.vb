@@ -172,10 +172,10 @@ Public Class ctlInterviewAgencyTab
     ''' <summary>
     ''' The argument is assigned straight to Enabled, so passing True enables all three buttons.
     ''' </summary>
-    Public Overrides Sub EnableControls(ByVal isDisabled As Boolean)
-        btnAddContact.Enabled = isDisabled
-        btnDeleteContact.Enabled = isDisabled
-        btnEditContact.Enabled = isDisabled
+    Public Overrides Sub EnableControls(ByVal enable As Boolean)
+        btnAddContact.Enabled = enable
+        btnDeleteContact.Enabled = enable
+        btnEditContact.Enabled = enable
     End Sub
 
 #End Region

@@ -652,19 +652,19 @@ Public Class ctlNutritionContact
     ''' Passing True enables the add buttons and the tree. Edit and Delete are only ever turned off
     ''' here, because they depend on the selected node.
     ''' </summary>
-    Public Overrides Sub EnableControls(ByVal isDisabled As Boolean)
+    Public Overrides Sub EnableControls(ByVal enable As Boolean)
         Try
 
-            btnAddGoalSettingContact.Enabled = isDisabled
-            btnAddGroupEducationContact.Enabled = isDisabled
-            btnAddIndividualContact.Enabled = isDisabled
-            If isDisabled = False Then
-                btnDeleteContact.Enabled = isDisabled
-                btnEditContact.Enabled = isDisabled
+            btnAddGoalSettingContact.Enabled = enable
+            btnAddGroupEducationContact.Enabled = enable
+            btnAddIndividualContact.Enabled = enable
+            If enable = False Then
+                btnDeleteContact.Enabled = enable
+                btnEditContact.Enabled = enable
             End If
-            btnAddMaterialContact.Enabled = isDisabled
-            btnAddPeerCounselorReference.Enabled = isDisabled
-            tvNutritionEducation.Enabled = isDisabled
+            btnAddMaterialContact.Enabled = enable
+            btnAddPeerCounselorReference.Enabled = enable
+            tvNutritionEducation.Enabled = enable
 
             ' Outside CertGuidedScript mode, a certification or mid-certification assessment that
             ' is not valid disables every action regardless of the argument.

@@ -151,9 +151,9 @@ Public Class ctlParticipantControlBase
 #Region "Public Subs"
 
     ''' <summary>
-    ''' Does nothing here; subclasses decide what the flag disables.
+    ''' Does nothing here; subclasses decide which controls the flag enables.
     ''' </summary>
-    Public Overridable Sub EnableControls(ByVal isDisabled As Boolean)
+    Public Overridable Sub EnableControls(ByVal enable As Boolean)
 
     End Sub
 

@@ -325,18 +325,18 @@ Public Class ctlReferrals
     ''' <summary>
     ''' Passing True enables every listed control, and False disables them.
     ''' </summary>
-    Public Overrides Sub EnableControls(ByVal isDisabled As Boolean)
+    Public Overrides Sub EnableControls(ByVal enable As Boolean)
         Try
 
-            btnAddReferral.Enabled = isDisabled
-            btnDelete.Enabled = isDisabled
-            btnEditReferral.Enabled = isDisabled
-            btnPrint.Enabled = isDisabled
-            umeRemove.Enabled = isDisabled
-            umeSelect.Enabled = isDisabled
-            lstAvailablePrograms.Enabled = isDisabled
-            lstSelectedPrograms.Enabled = isDisabled
-            tvProgramReferrals.Enabled = isDisabled
+            btnAddReferral.Enabled = enable
+            btnDelete.Enabled = enable
+            btnEditReferral.Enabled = enable
+            btnPrint.Enabled = enable
+            umeRemove.Enabled = enable
+            umeSelect.Enabled = enable
+            lstAvailablePrograms.Enabled = enable
+            lstSelectedPrograms.Enabled = enable
+            tvProgramReferrals.Enabled = enable
 
             ' In Local and Mpp modes the tree stays enabled whatever the argument.
             If WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.Local Or WIC.Common.Utilities.ApplicationMode = WIC.Common.Utilities.ApplicationModeType.Mpp Then

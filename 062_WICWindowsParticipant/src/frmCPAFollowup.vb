@@ -194,7 +194,7 @@ Public Class frmCPAFollowup
         Try
             ' Passing True enables the combo, because the argument is assigned straight to
             ' Enabled.
-            EnableControls(isDisabled:=True)
+            EnableControls(enable:=True)
         Catch ex As Exception
             Throw ex
         End Try
@@ -213,9 +213,9 @@ Public Class frmCPAFollowup
         End Try
     End Sub
 
-    Private Sub EnableControls(ByVal isDisabled As Boolean)
+    Private Sub EnableControls(ByVal enable As Boolean)
         Try
-            Me.cboIssueFrequency.Enabled = isDisabled
+            Me.cboIssueFrequency.Enabled = enable
         Catch ex As Exception
             CType(Me.ParentForm, DRALENIA.BPDS.Windows.Forms.Form).HandleException(ex, Me.ParentForm.Text)
         End Try
