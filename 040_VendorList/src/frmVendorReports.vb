@@ -45,7 +45,7 @@ Namespace Global.WIC.Windows.Vendor
             End Sub
 
             ''' <summary>
-            ''' A report with the first commit's dialog made for it: one that sends the report itself (no definition), or
+            ''' A report with a dialog of its own: one that sends the report itself (no definition), or
             ''' one whose date range and destination (CtlDateRange, CtlReportDestination) give the definition's.
             ''' </summary>
             Public Sub New(ByVal name As String, ByVal description As String, ByVal dialog As Func(Of Form), Optional ByVal define As Func(Of Date, Date, IReportParameter(), IReportDefinition) = Nothing)
@@ -78,7 +78,7 @@ Namespace Global.WIC.Windows.Vendor
             End Get
         End Property
 
-        ''' <summary>The first commit's other vendor reports, each through the data call its list item and mapping name.</summary>
+        ''' <summary>The other vendor reports, each through the data call its list item and mapping name.</summary>
         Public Shared ReadOnly ListedReports() As ListedReport = {
             New ListedReport("Violation Summary", "Summarizes the vendor violations found in a date range.", Function() New frmGenerateViolationReportSummary, Function(f, t, p) Define(Of ViolationSummaryListItems)(Service.GetViolationSummaryListItems(f, t), Function(i) New ViolationSummaryReportDefinition(i, p))),
             New ListedReport("Authorized Vendors", "Lists the authorized vendors.", False, Function(f, t, p) Define(Of AuthorizedVendorListItems)(Service.GetAuthorizedVendors(), Function(i) New AuthorizedVendorsReportDefinition(i, p))),
