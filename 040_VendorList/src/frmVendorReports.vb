@@ -54,7 +54,7 @@ Namespace Global.WIC.Windows.Vendor
             End Sub
 
             ''' <summary>
-            ''' A report whose first-commit dialog reads its rows itself: the definition of the rows it holds, and its destination.
+            ''' A report whose own dialog reads its rows itself: the definition of the rows it holds, and its destination.
             ''' </summary>
             Public Sub New(ByVal name As String, ByVal description As String, ByVal dialog As Func(Of Form), ByVal fromDialog As Func(Of Object, IReportParameter(), IReportDefinition), ByVal destinationOf As Func(Of Object, OutputDestination))
                 Me.New(name, description, dialog)
@@ -63,7 +63,7 @@ Namespace Global.WIC.Windows.Vendor
             End Sub
 
             ''' <summary>
-            ''' A report whose first-commit dialog gives its dates and whose rows go to a workbook with the captions and
+            ''' A report whose own dialog gives its dates and whose rows go to a workbook with the captions and
             ''' formats the dialog holds (False where there are no rows).
             ''' </summary>
             Public Sub New(ByVal name As String, ByVal description As String, ByVal dialog As Func(Of Form), ByVal export As Func(Of Object, Boolean))

@@ -1,7 +1,7 @@
 ' WicServicesStandIn: a plain stand-in of the central web services server for this project's runs and tests.
 ' Dispatcher: what serves an operation of a service, in this order: (1) the stand-in's own code, the method of the
 ' operation's name in the class WicServicesStandIn.Operations.<Service> (stubs/WicServices/Operations), written where
-' the next two do not answer as the callers read it, (2) the first-commit server class that holds it (057's
+' the next two do not answer as the callers read it, (2) the project's own server class that holds it (057's
 ' VendorService: its web method X or XXML),
 ' (3) the business manager that the agent's offline branch of that service calls, its method of the operation's name
 ' (or of the name that branch calls it by). The parameters are read by element name (else by the proxy's positions) into the serving method's parameter types;

@@ -176,7 +176,7 @@ Public Class VendorEventsAndReportsJobTests
         End Using
     End Sub
 
-    ''' <summary>VendorList > File > Reports (040 frmVendorReports): the first commit's other vendor reports are listed after
+    ''' <summary>VendorList > File > Reports (040 frmVendorReports): the other vendor reports are listed after
     ''' the four; one over a date range reads its rows through its data call into its definition.</summary>
     <Fact>
     Public Sub TheVendorReportsListOffersTheOtherVendorReports()
@@ -191,8 +191,8 @@ Public Class VendorEventsAndReportsJobTests
         End Using
     End Sub
 
-    ''' <summary>VendorList > File > Reports > Civil Money Penalties (040 frmVendorReports): the report opens the first commit's
-    ''' dialog made for it (frmCivilMoneyPenalties), which reads the penalties of its dates; the report is their definition.</summary>
+    ''' <summary>VendorList > File > Reports > Civil Money Penalties (040 frmVendorReports): the report opens its own
+    ''' dialog (frmCivilMoneyPenalties), which reads the penalties of its dates; the report is their definition.</summary>
     <Fact>
     Public Sub AReportWhoseDialogReadsItsRowsSendsThem()
         mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO VENDORCIVILMONEYPENALTY (CIVILMONEYPENALTYID, VENDORID, PENALTYDATE, PENALTYASSESSED) VALUES (5530, '553', '2026-11-02', 300)")
@@ -244,8 +244,8 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Equal("[][]", "[" & CStr(row("ReinstateDate")) & "][" & CStr(row("TerminationDate")) & "]")
     End Sub
 
-    ''' <summary>VendorList > File > Reports > Vendors without Monitoring Visits (040 frmVendorReports): the report opens the
-    ''' first commit's dialog made for it, and its data call is served, its rows read into its definition: a vendor's last
+    ''' <summary>VendorList > File > Reports > Vendors without Monitoring Visits (040 frmVendorReports): the report opens its
+    ''' own dialog, and its data call is served, its rows read into its definition: a vendor's last
     ''' monitoring visit (V_VENDOR_WITHOUT_MONITORING_REPORTITEMS).</summary>
     <Fact>
     Public Sub AReportWithItsOwnDialogOpensItAndReadsItsRows()
