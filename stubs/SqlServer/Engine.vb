@@ -630,10 +630,6 @@ Friend Class Engine
         If target IsNot Nothing Then Assign(sc, target, CLng(status))
     End Sub
 
-    ''' <summary>
-    ''' Runs db/procedures/&lt;name&gt;.sql. Its line "-- Parameters: @a [type], @b [type] OUTPUT" names the
-    ''' parameters in order; arguments bind by name (trailing blanks aside, as SQL Server compares names), else by position. Output values go back into the arguments.
-    ''' </summary>
     ''' <summary>db/procedures/&lt;name&gt;.sql, or Nothing when there is none.</summary>
     Private Function ProcedureFile(ByVal name As String) As String
         Dim dir As String = Path.Combine(Program.DbFolder, "procedures")
@@ -641,6 +637,10 @@ Friend Class Engine
         Return Directory.GetFiles(dir, "*.sql").FirstOrDefault(Function(f) Path.GetFileNameWithoutExtension(f).Equals(name, StringComparison.OrdinalIgnoreCase))
     End Function
 
+    ''' <summary>
+    ''' Runs db/procedures/&lt;name&gt;.sql. Its line "-- Parameters: @a [type], @b [type] OUTPUT" names the
+    ''' parameters in order; arguments bind by name (trailing blanks aside, as SQL Server compares names), else by position. Output values go back into the arguments.
+    ''' </summary>
     Public Function CallProcedure(ByVal name As String, ByVal args As List(Of ProcArg)) As Integer
         Dim file As String = ProcedureFile(name)
         If file Is Nothing Then Throw New SqlError(2812, "Could not find stored procedure '" & name & "'.")

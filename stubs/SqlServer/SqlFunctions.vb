@@ -309,8 +309,6 @@ Friend Module SqlFunctions
         End Function
     End Class
 
-    ' STR(number [, length [, decimals]]): the number rounded to its decimals, right-aligned in length characters
-    ' (10 and 0 by default); a number that does not fit gives length asterisks.
     ''' <summary>REPLICATE(text, n): the text n times; NULL for a negative n.</summary>
     <SqliteFunction(Name:="replicate", Arguments:=2, FuncType:=FunctionType.Scalar)>
     Public Class FnReplicate
@@ -321,6 +319,8 @@ Friend Module SqlFunctions
         End Function
     End Class
 
+    ' STR(number [, length [, decimals]]): the number rounded to its decimals, right-aligned in length characters
+    ' (10 and 0 by default); a number that does not fit gives length asterisks.
     <SqliteFunction(Name:="str", Arguments:=-1, FuncType:=FunctionType.Scalar)>
     Public Class FnStr
         Inherits SqliteFunction
@@ -424,11 +424,6 @@ Friend Module SqlFunctions
         End Function
     End Class
 
-    ''' <summary>
-    ''' tsql_xml_concat(escape, value, dir1, key1, ...): the aggregate the rewriter puts for FOR XML PATH(''): the
-    ''' rows' values (NULLs left out) joined without separator in the order of the keys ('A' ascending, 'D'
-    ''' descending; text without regard to case), XML-escaped when escape is 1; NULL for no rows.
-    ''' </summary>
     ''' <summary>STDEV: the sample standard deviation of the values not NULL; NULL for fewer than two.</summary>
     <SqliteFunction(Name:="stdev", Arguments:=1, FuncType:=FunctionType.Aggregate)>
     Public Class FnStdev
@@ -458,6 +453,11 @@ Friend Module SqlFunctions
         Return Math.Sqrt(values.Sum(Function(v) (v - mean) * (v - mean)) / (values.Count - lessBy))
     End Function
 
+    ''' <summary>
+    ''' tsql_xml_concat(escape, value, dir1, key1, ...): the aggregate the rewriter puts for FOR XML PATH(''): the
+    ''' rows' values (NULLs left out) joined without separator in the order of the keys ('A' ascending, 'D'
+    ''' descending; text without regard to case), XML-escaped when escape is 1; NULL for no rows.
+    ''' </summary>
     <SqliteFunction(Name:="tsql_xml_concat", Arguments:=-1, FuncType:=FunctionType.Aggregate)>
     Public Class FnXmlConcat
         Inherits SqliteFunction

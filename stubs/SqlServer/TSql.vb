@@ -391,7 +391,6 @@ Friend Module TSql
         Return New Tok(TK.Word, text)
     End Function
 
-    ''' <summary>Rewrites one statement into the SQLite form.</summary>
     ''' <summary>
     ''' A call of a scalar user function of db/functions/&lt;name&gt;.sql, as the expression that file holds (in
     ''' parentheses) with each parameter its "-- Parameters: @a, @b" line names replaced by the call's argument;
@@ -421,6 +420,7 @@ Friend Module TSql
         Return result
     End Function
 
+    ''' <summary>Rewrites one statement into the SQLite form.</summary>
     Public Function Rewrite(ByVal src As List(Of Tok), ByVal ctx As IRewriteContext) As String
         Dim L As New List(Of Tok)(src)
         SelectInto(L)
@@ -1002,13 +1002,6 @@ Friend Module TSql
     End Sub
 
     ''' <summary>
-    ''' SQL Server adds a datetime and a text as dates: the text is made a datetime (a time alone is that time on
-    ''' day 0, 1900-01-01) and added, so APPOINTMENTDATE + '09:00' is that date at 09:00. Each a + b whose one
-    ''' operand is a datetime (a datetime column, variable or date function) and the other a string becomes
-    ''' tsql_dateplus(a, b); string + string stays a concatenation. A datetime + a number adds days (dateValue + 1),
-    ''' where a datetime is also a name the statement gives a datetime (select @firstOfMonth as dateValue).
-    ''' </summary>
-    ''' <summary>
     ''' T-SQL takes a query of a UNION in parentheses, UNION (SELECT ...); SQLite takes it bare: the parentheses go.
     ''' </summary>
     Private Sub UnionOperandParens(ByVal L As List(Of Tok))
@@ -1023,6 +1016,13 @@ Friend Module TSql
         Next
     End Sub
 
+    ''' <summary>
+    ''' SQL Server adds a datetime and a text as dates: the text is made a datetime (a time alone is that time on
+    ''' day 0, 1900-01-01) and added, so APPOINTMENTDATE + '09:00' is that date at 09:00. Each a + b whose one
+    ''' operand is a datetime (a datetime column, variable or date function) and the other a string becomes
+    ''' tsql_dateplus(a, b); string + string stays a concatenation. A datetime + a number adds days (dateValue + 1),
+    ''' where a datetime is also a name the statement gives a datetime (select @firstOfMonth as dateValue).
+    ''' </summary>
     Private Sub DatePlus(ByVal L As List(Of Tok), ByVal ctx As IRewriteContext)
         Dim dateNames As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
         For a = 0 To L.Count - 1
