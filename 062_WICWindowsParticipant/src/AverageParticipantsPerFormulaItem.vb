@@ -194,10 +194,6 @@ Namespace Global.WIC.FoodInstruments
         End Property
 
         ''' <summary>
-        ''' An item from one row of the report query; a column the row lacks or a null leaves the
-        ''' property at its default.
-        ''' </summary>
-        ''' <summary>
         ''' A report row has no mappings or rules of its own.
         ''' </summary>
         Protected Overrides Sub InitObject()
@@ -206,6 +202,10 @@ Namespace Global.WIC.FoodInstruments
         Public Overrides Sub Verify()
         End Sub
 
+        ''' <summary>
+        ''' An item from one row of the report query; a column the row lacks or a null leaves the
+        ''' property at its default.
+        ''' </summary>
         Public Shared Function FromDataRow(ByVal row As DataRow) As AverageParticipantsPerFormulaItem
             Dim item As New AverageParticipantsPerFormulaItem
             If row.Table.Columns.Contains("FORMULA") AndAlso Not IsDBNull(row("FORMULA")) Then item.FormulaName = CStr(row("FORMULA"))

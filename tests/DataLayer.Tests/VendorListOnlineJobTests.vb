@@ -257,7 +257,6 @@ Public Class VendorListOnlineJobTests
         End Using
     End Sub
 
-    ''' <summary>V9: High Risk Criteria lists the shipped criteria, the total (TOT) that makes a vendor high risk among them.</summary>
     ''' <summary>U5: a violation classification added in the reference utility (frmViolationClassification) is read back to edit.</summary>
     <Fact>
     Public Sub AViolationClassificationAddedIsReadBackToEdit()
@@ -272,6 +271,7 @@ Public Class VendorListOnlineJobTests
         Assert.Equal(30S, read.dtViolationClassification(0).SecondOccuranceDisqLength)
     End Sub
 
+    ''' <summary>V9: High Risk Criteria lists the shipped criteria, the total (TOT) that makes a vendor high risk among them.</summary>
     <Fact>
     Public Sub TheHighRiskCriteriaAreListed()
         Dim criteria = New VendorServicesAgent().GetHighRiskCriterias()
