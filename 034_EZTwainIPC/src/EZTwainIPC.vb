@@ -30,6 +30,21 @@ Public Class EZTwainIPC
     Public Const cmd = "(\S+)" '                                            \S+ = non-whitespaces match
   End Class
 
+  'A call's parameters are read back only as the plain values a client sends: an object array of
+  '  strings, numbers, booleans and byte arrays.
+  Private Class ParameterBinder
+    Inherits Runtime.Serialization.SerializationBinder
+
+    Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+      For Each allowed As Type In New Type() {GetType(Object()), GetType(String), GetType(Integer), GetType(Long), GetType(Double), GetType(Boolean), GetType(Byte())}
+        If allowed.FullName = typeName AndAlso allowed.Assembly.GetName().Name = New Reflection.AssemblyName(assemblyName).Name Then
+          Return allowed
+        End If
+      Next
+      Throw New Runtime.Serialization.SerializationException("Type " & typeName & " is not a call parameter.")
+    End Function
+  End Class
+
   Private Enum Calls
     AbortAllPendingXfers = 0
     Acquire = 1
@@ -234,6 +249,7 @@ Public Class EZTwainIPC
     Dim formatter As Runtime.Serialization.Formatters.Binary.BinaryFormatter = Nothing
     Try
       formatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+      formatter.Binder = New ParameterBinder()
       Using memoryStream As New MemoryStream(Convert.FromBase64String(value))
         Return formatter.Deserialize(memoryStream)
       End Using

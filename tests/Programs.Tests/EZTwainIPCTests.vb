@@ -62,4 +62,17 @@ Public Class EZTwainIPCTests
         Assert.True(results(1).Item2)
     End Sub
 
+    <Fact>
+    Public Sub ACallTakesPlainValuesAsItsParametersAndRefusesAnyOtherObject()
+        Dim params = Function(value As Object) As String
+                         Dim stream As New MemoryStream()
+                         Call New BinaryFormatter().Serialize(stream, New Object() {value})
+                         Return Convert.ToBase64String(stream.ToArray())
+                     End Function
+
+        Assert.StartsWith("ACK" & vbTab, Answers("Call SetAppTitle " & params("Clinic scanner"))(0).Item1)
+        Dim run As ProgramRun = ProgramRun.Run(Sub() Call New EZTwainIPC.EZTwainIPC().ProcessInput("Call SetAppTitle " & params(New Version(1, 0))), 30)
+        Assert.IsType(Of Runtime.Serialization.SerializationException)(run.Exception)
+    End Sub
+
 End Class
