@@ -80,9 +80,11 @@ Public NotInheritable Class Cache
 
       End If
 
+      ' No DACL is set, so the mapping takes the creator's default DACL
+      ' instead of a NULL DACL that grants everyone access.
       lcPointer = New IntPtr(0)
 
-      If ApiHelper.SetSecurityDescriptorDacl(lcSecurityDescriptor, 1, _
+      If ApiHelper.SetSecurityDescriptorDacl(lcSecurityDescriptor, 0, _
           lcPointer, 0) = 0 Then
 
         Throw New Exception("SetSecurityDescriptorDacl failed: " _

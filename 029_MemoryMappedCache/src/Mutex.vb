@@ -35,13 +35,13 @@ Friend NotInheritable Class Mutex
 
     End If
 
-    ' Add a NULL DACL to the security descriptor. With a NULL DACL
-    ' everyone is granted access.
+    ' No DACL is set, so the mutex takes the creator's default DACL
+    ' instead of a NULL DACL that grants everyone access.
 
     lcPointer = New IntPtr(0)
 
     If ApiHelper.SetSecurityDescriptorDacl(lcSecurityDescriptor, _
-        1, lcPointer, 0) = 0 Then
+        0, lcPointer, 0) = 0 Then
 
       Throw New System.Exception("SetSecurityDescriptorDacl failed: " _
           & ApiHelper.GetWin32ErrorMessage(Marshal.GetLastWin32Error()))
