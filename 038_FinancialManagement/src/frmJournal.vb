@@ -696,6 +696,7 @@ Public Class frmJournal
                         bytes = encoding.GetBytes(xmlImportJournalEntries)
                         stream = New System.IO.MemoryStream(bytes)
                         formatter = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter
+                        formatter.Binder = New ImportJournalBinder()
                         objRes = formatter.Deserialize(stream)
                         importJournalEntries = CType(objRes, ImportJournalEntryListItems)
 
@@ -828,5 +829,22 @@ Public Class frmJournal
 
     End Sub
 #End Region
+
+    ''' <summary>
+    ''' An import file is read only as a list of journal entry items with their rules and plain values.
+    ''' </summary>
+    Private Class ImportJournalBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            For Each allowed As Type In New Type() {GetType(ImportJournalEntryListItems), GetType(ImportJournalEntryListItem), GetType(Rules), GetType(Rule), GetType(Rule.LevelTypeEnum), _
+                    GetType(ArrayList), GetType(Object()), GetType(String), GetType(Integer), GetType(Long), GetType(Boolean), GetType(Decimal), GetType(Date)}
+                If allowed.FullName = typeName AndAlso allowed.Assembly.GetName().Name = New System.Reflection.AssemblyName(assemblyName).Name Then
+                    Return allowed
+                End If
+            Next
+            Throw New System.Runtime.Serialization.SerializationException("Type " & typeName & " is not part of a journal import file.")
+        End Function
+    End Class
 
 End Class
