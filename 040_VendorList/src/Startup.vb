@@ -85,7 +85,7 @@ Public Class StartUp
                         ' Either permission lets startup continue; any other access ends it with a
                         ' message.
                         If (WIC.Shared.Security.ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.SpecialAll, FeatureTypeEnum.VendorList) Or _
-                            WIC.Shared.Security.ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.NoAccess, FeatureTypeEnum.VendorList)) Then
+                            WIC.Shared.Security.ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.View, FeatureTypeEnum.VendorList)) Then
                             'OK
                         Else
                             ' User is a member but their role does not provide the
