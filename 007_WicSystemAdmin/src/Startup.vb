@@ -83,9 +83,9 @@ Public Class Startup
                         ' can show form
                         '( if user has System Access Log permission)
                         If (ApplicationManager.CurrentStaffMember.HasPermission( _
-                        AccessLevelTypeEnum.Denied, FeatureTypeEnum.SystemAccessLog) = True) Or _
+                        AccessLevelTypeEnum.Full, FeatureTypeEnum.SystemAccessLog) = True) Or _
                         (ApplicationManager.CurrentStaffMember.HasPermission( _
-                        AccessLevelTypeEnum.None, FeatureTypeEnum.SystemAccessLog) = True) Then
+                        AccessLevelTypeEnum.View, FeatureTypeEnum.SystemAccessLog) = True) Then
                             ' The entry is logged only after the permission check passes.
                             ' LogSystemEntry stores its id, so the Finally block logs the exit
                             ' once the form closes or throws. The start time is 24-hour HHmm, so
