@@ -228,7 +228,7 @@ Public Class frmGenerateReports
                             MsgBox(ResourceManager.GetString(5109D, New String() {"Generate", "Reports"}), MsgBoxStyle.Exclamation, Me.Text)
                         End If
                     Case FoodDistributionReportAgency
-                        If (ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Print, FeatureTypeEnum.FoodDistributionReportsFoodCenters)) Then
+                        If (ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.Print, FeatureTypeEnum.FoodDistributionReports)) Then
                             GenerateAgencyFoodDistributionReport()
                         Else
                             MsgBox(ResourceManager.GetString(5109D, New String() {"Generate", "Reports"}), MsgBoxStyle.Exclamation, Me.Text)
