@@ -98,13 +98,13 @@ Partial Public Class frmParticipantFolder
 
 
     ''' <summary>
-    ''' Opens the breastfeeding issuance form. It checks the same feature and access level as the
-    ''' history view.
+    ''' Opens the breastfeeding issuance form. It checks the same feature as the history view, with
+    ''' write access.
     ''' </summary>
     Public Sub IssueBreastfeedingItems()
         Try
             ' Check permission to Issue Breasfeeding items
-            If WIC.Shared.Security.ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.ReadAccess, FeatureTypeEnum.WeighCounsel) Then
+            If WIC.Shared.Security.ApplicationManager.CurrentStaffMember.HasPermission(AccessLevelTypeEnum.ReadWriteAccess, FeatureTypeEnum.WeighCounsel) Then
                 Dim frmIssueBFItems As New WIC.Windows.Breastfeeding.frmIssuance
                 frmIssueBFItems.StateWicId = mParticipant.StateWicId
                 ' The middle initial and a trailing space are added only when the initial is
