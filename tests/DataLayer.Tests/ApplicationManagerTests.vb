@@ -69,4 +69,23 @@ Public Class ApplicationManagerTests
         Assert.Equal(New ApplicationManager().Encrypt("Secret123"), mServer.NewHelper().ExecuteScalar("SELECT PASSWORD FROM PASSWORDHISTORY WHERE USERID = 'clerk5'"))
     End Sub
 
+    <Fact>
+    Public Sub EachUserGetsTheRolesHeldAtThePickedLocation()
+        ' clerk6 at location 12 and then clerk61 at location 2: the same characters once run together.
+        AddUser("clerk6", Today.AddYears(1))
+        AddUser("clerk61", Today.AddYears(1))
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO LOCATION (LocationID, ServiceSiteID, AgencyID) VALUES (12, '061', '060')")
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO Role (RoleID, RoleName, DESCRIPTION) VALUES (6, 'Front Desk', 'Schedules appointments')")
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (12, 1, 'clerk6')")
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO USERLOCATIONROLE (LOCATIONID, ROLEID, USERID) VALUES (2, 6, 'clerk61')")
+
+        ApplicationManager.LoginAutomatically("clerk6", "Secret123")
+        Call New ApplicationManager().GetUserPermissions("060", "061")
+        Assert.Equal(1, ApplicationManager.CurrentStaffMember.Roles(0).RoleId)
+        ApplicationManager.LoginAutomatically("clerk61", "Secret123")
+        Call New ApplicationManager().GetUserPermissions("010", "011")
+
+        Assert.Equal(6, ApplicationManager.CurrentStaffMember.Roles.Cast(Of WIC.Security.Role)().Single().RoleId)
+    End Sub
+
 End Class

@@ -438,16 +438,16 @@ Namespace Security
                 Thread.CurrentPrincipal = StaffMemberFactory.Create(authManager.CurrentUser, staffRoles, location)
                 Dim Result As String
                 Try
-                    ' Cache key is the trimmed, lower-cased user ID followed by the location ID,
-                    ' e.g. " JSmith " and "12" give "jsmith12".
-                    Result = CStr(mCache.Contents(authManager.CurrentUser.UserId.Trim().ToLower() & location.LocationId))
+                    ' Cache key is the trimmed, lower-cased user ID, "_" and the location ID,
+                    ' e.g. " JSmith " and "12" give "jsmith_12".
+                    Result = CStr(mCache.Contents(authManager.CurrentUser.UserId.Trim().ToLower() & "_" & location.LocationId))
                     If Result Is Nothing Then
                         staffRoles = ServiceAgents.Instance.SecurityServicesAgent().GetRoles(authManager.CurrentUser.UserId, location.LocationId)
                         ' A failed cache write is ignored so the roles just fetched are still
                         ' applied.
                         Try
                             xmlTranslator.toXML(CType(staffRoles, BusinessObjectCollection), Result)
-                            mCache.Assign(authManager.CurrentUser.UserId.Trim().ToLower() & location.LocationId, Result)
+                            mCache.Assign(authManager.CurrentUser.UserId.Trim().ToLower() & "_" & location.LocationId, Result)
                         Catch cacheError As Exception
                         End Try
 
