@@ -7,6 +7,7 @@ need=()
 command -v csharp >/dev/null 2>&1 || need+=(mono-complete)
 command -v xvfb-run >/dev/null 2>&1 || need+=(xvfb)
 command -v gcc >/dev/null 2>&1 || need+=(gcc)
+ldconfig -p | grep -q libXtst.so.6 || need+=(libxtst6)
 if [ ${#need[@]} -gt 0 ]; then
     apt-get update -qq
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null

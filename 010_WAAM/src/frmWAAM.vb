@@ -176,10 +176,8 @@ Public Class frmWAAM
     End Sub
 
     Private Sub frmWAAM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Load clicks OK at once, so the initial check states are applied and the application
-        ' exits without waiting for the user.
+        ' The list is shown with its initial check states; the user's OK applies them.
         CreateItems()
-        cmdOk.PerformClick()
     End Sub
 
 

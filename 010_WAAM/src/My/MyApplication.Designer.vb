@@ -11,12 +11,10 @@ Namespace My
         End Sub
 
         ''' <summary>
-        ''' frmWAAM is the startup form. Its list is filled before it is shown, because its Load
-        ''' clicks OK at once.
+        ''' frmWAAM is the startup form. Its Load fills its list.
         ''' </summary>
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Global.WAAM.My.Forms.frmWAAM.CreateItems()
             Me.MainForm = Global.WAAM.My.Forms.frmWAAM
         End Sub
 
