@@ -41,16 +41,15 @@ Public Class ApplicationStateListener
     Private Shared WithEvents mApplicationStateManager As ApplicationStateManager
 
     ''' <summary>
-    ''' Only the first listener constructed in an app domain creates the shared manager and
-    ''' attaches its own RemoteStateChanged to it. Later instances reuse that manager without
-    ''' subscribing.
+    ''' Only the first listener constructed in an app domain creates the shared manager. Every
+    ''' instance attaches its own RemoteStateChanged to it.
     ''' </summary>
     Sub New()
         If mApplicationStateManager Is Nothing Then
             mApplicationStateManager = New ApplicationStateManager()
-            AddHandler mApplicationStateManager.StateChanged, New ApplicationStateManager.StateChangedEventHandler( _
-                                                                    AddressOf Me.RemoteStateChanged)
         End If
+        AddHandler mApplicationStateManager.StateChanged, New ApplicationStateManager.StateChangedEventHandler( _
+                                                                AddressOf Me.RemoteStateChanged)
 
     End Sub
 
@@ -91,7 +90,7 @@ Public Class ApplicationStateListener
 
     End Sub
     ''' <summary>
-    ''' Changes go through the shared manager, so every change reaches the listener subscribed
+    ''' Changes go through the shared manager, so every change reaches each listener subscribed
     ''' in the constructor, whichever instance was called.
     ''' </summary>
     Public Sub CHangeState(ByVal stateEventArgs As ApplicationStateEventArgs, _

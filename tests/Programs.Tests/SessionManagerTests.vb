@@ -36,6 +36,18 @@ Public Class SessionManagerTests
     End Sub
 
     <Fact>
+    Public Sub EveryListenerRaisesTheStateChangesOfItsProgram()
+        ' The tray's listener is not always the first one made in its program.
+        Dim first As New WIC.Messages.AppStateListener.ApplicationStateListener()
+        Dim second As New WIC.Messages.AppStateListener.ApplicationStateListener()
+        Dim heard As WIC.Messages.AppStateListener.ApplicationStateEventArgs = Nothing
+        AddHandler second.StateChanged, Sub(state, session) heard = state
+        Dim offline As New WIC.Messages.AppStateListener.WicSessionStateEventArgs(False)
+        first.CHangeState(offline, Nothing)
+        Assert.Same(offline, heard)
+    End Sub
+
+    <Fact>
     Public Sub LogOffClosesARunningModuleProgram()
         ' The workstation's settings (as start.sh copies them) name the session manager that closes the programs.
         File.Copy(Path.Combine(BinFolder, "..", "config", "SessionSettings.xml"), Path.Combine(BinFolder, "SessionSettings.xml"), True)
