@@ -1401,7 +1401,7 @@ Public Class frmRedemption
                 Next
                 translator.toXML(mRedeemedHeldReceipts, msg)
                 msg = WIC.ServiceAgents.ServiceInstance.DirectDistributionServices.SaveHeldReciepts(msg)
-                If Not msg.IndexOf("Error") = -1 Or msg = "" Then
+                If msg.IndexOf("Error") = -1 Or msg = "" Then
                     Me.Close()
                 End If
             End If
