@@ -34,7 +34,7 @@ Public Class frmPrintAddressLabels
 	''' Custom numeric format: each # is filled by a digit counted from the right.
 	''' </summary>
 	Private TelephoneFormat As String = "(###) ### - ####"
-    Const ZipFormat As String = "##### - ####"
+    Const ZipFormat As String = "00000 - 0000"
 
 #End Region
 

@@ -62,7 +62,7 @@ Partial Public Class frmAgencyList
     ''' </summary>
     Private Const NoPermissionText As String = "to update Outreach information."
     Private Const TelephoneFormat As String = "(###) ### - ####"
-    Private Const ZipFormat As String = "##### - ####"
+    Private Const ZipFormat As String = "00000 - 0000"
 #End Region
 
 #Region " Properties "

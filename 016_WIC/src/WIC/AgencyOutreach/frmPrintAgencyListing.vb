@@ -17,7 +17,7 @@ Partial Public Class frmPrintAgencyListing
     Private Const WindowTitle As String = "Produce Outreach Database Listing Report"
     Private Const AllCounty As String = "{ALL}"
     Private TelephoneFormat As String = "(###) ### - ####"
-    Private Const ZipFormat As String = "##### - ####"
+    Private Const ZipFormat As String = "00000 - 0000"
 
 #End Region
 
