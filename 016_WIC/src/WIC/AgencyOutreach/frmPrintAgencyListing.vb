@@ -194,7 +194,9 @@ Partial Public Class frmPrintAgencyListing
                 Call GetName()
 
                 For Each lAgancy In lAgencies
-                    lAgancy.AgencyName = tempStr
+                    ' Nothing, not an empty text: the listing's AgencyName field is filled from
+                    ' OrganizationName, and an AgencyName of its own would stop the report.
+                    lAgancy.AgencyName = Nothing
                     If IsNumeric(lAgancy.Telephone) Then
                         ' Only numeric values are reformatted, for example 5551234567 becomes
                         ' "(555) 123 - 4567". Any other text is left as it is.
