@@ -164,18 +164,18 @@ Partial Public Class frmPrintAgencyListing
                             [Shared].Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), DRALENIA.BPDS.DataAccess.ComparerType.[And])
                 lAgencies = agencies.Search(Filters)
             ElseIf (cboCounty.Text.Trim = AllCounty And umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim <> String.Empty) Then
-                Filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ZipCode", DRALENIA.BPDS.DataAccess.OperatorType.StartsWith, umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim & "%"), DRALENIA.BPDS.DataAccess.ComparerType.[And])
+                Filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ZipCode", DRALENIA.BPDS.DataAccess.OperatorType.StartsWith, umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim), DRALENIA.BPDS.DataAccess.ComparerType.[And])
                 Filters.Add(New DRALENIA.BPDS.DataAccess.Filter("AgencyId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, _
                             [Shared].Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), DRALENIA.BPDS.DataAccess.ComparerType.[And])
                 lAgencies = agencies.Search(Filters)
             ElseIf (cboCounty.Text.Trim = NoneSelected And umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim <> String.Empty) Then
-                Filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ZipCode", DRALENIA.BPDS.DataAccess.OperatorType.Equal, umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim() & "%"), DRALENIA.BPDS.DataAccess.ComparerType.[And])
+                Filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ZipCode", DRALENIA.BPDS.DataAccess.OperatorType.Equal, umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim()), DRALENIA.BPDS.DataAccess.ComparerType.[And])
                 Filters.Add(New DRALENIA.BPDS.DataAccess.Filter("AgencyId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, _
                             [Shared].Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), DRALENIA.BPDS.DataAccess.ComparerType.[And])
                 lAgencies = agencies.Search(Filters)
             Else
                 If umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim <> "" Then
-                    Filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ZipCode", DRALENIA.BPDS.DataAccess.OperatorType.Equal, umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim() & "%"), DRALENIA.BPDS.DataAccess.ComparerType.[And])
+                    Filters.Add(New DRALENIA.BPDS.DataAccess.Filter("ZipCode", DRALENIA.BPDS.DataAccess.OperatorType.Equal, umeZip.GetText(Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw).Trim()), DRALENIA.BPDS.DataAccess.ComparerType.[And])
                 End If
                 Filters.Add(New DRALENIA.BPDS.DataAccess.Filter("AgencyId", DRALENIA.BPDS.DataAccess.OperatorType.Equal, _
                             [Shared].Security.ApplicationManager.CurrentStaffMember.Location.AgencyId), DRALENIA.BPDS.DataAccess.ComparerType.[And])
