@@ -153,4 +153,17 @@ Public Class ParticipantListTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+
+    ''' <summary>P13 Transfer history, Print (030 frmXferHistory): a report printed later in the session starts a day before
+    ''' it is printed, not a day before the first report of the session.</summary>
+    <Fact>
+    Public Sub ATransferHistoryReportPrintedLaterStartsADayBeforeItIsPrinted()
+        Dim first As New ParticipantList.XferHistoryReportDefinition(New WIC.Participant.XferHistoryListItems())
+        Threading.Thread.Sleep(50)
+        Dim printed As Date = Date.Now
+        Dim later As New ParticipantList.XferHistoryReportDefinition(New WIC.Participant.XferHistoryListItems())
+
+        Dim startDate As Date = CDate(later.Parameters.Single(Function(p) p.Name = "parReportStartDate").Value)
+        Assert.True(startDate >= printed.AddDays(-1), startDate.ToString("o") & " is before " & printed.AddDays(-1).ToString("o"))
+    End Sub
 End Class
