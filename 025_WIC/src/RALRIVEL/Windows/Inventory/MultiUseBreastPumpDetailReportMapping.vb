@@ -26,7 +26,7 @@ Namespace WIC.Windows.Inventory
                                                     New TTXFieldMapping("AgencyId", "AgencyId"), _
                                                     New TTXFieldMapping("AgencyName", "AgencyName"), _
                                                     New TTXFieldMapping("BreastPumpId", "BreastPumpId"), _
-                                                    New TTXFieldMapping("ManufacturerName", "OrderNumber"), _
+                                                    New TTXFieldMapping("ManufacturerName", "ManufacturerName"), _
                                                     New TTXFieldMapping("Brand", "Brand"), _
                                                     New TTXFieldMapping("BrandType", "BrandType"), _
                                                     New TTXFieldMapping("SubClassUse", "SubClassUseCode"), _
