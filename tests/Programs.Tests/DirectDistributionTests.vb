@@ -21,38 +21,31 @@ Public Class DirectDistributionTests
     <Fact>
     Public Sub StaffWithPrintOnFoodDistributionReportsRunTheAgencyReportTheListOffersThem()
         ' D3: a role holding Print on the food distribution reports only; the list offers the agency report, a double-click runs it.
-        Dim principal As System.Security.Principal.IPrincipal = System.Threading.Thread.CurrentPrincipal
-        Dim role As New WIC.Security.Role("Agency reports")
-        role.FeaturePermissionListItems.Add(New WIC.Security.FeaturePermissionListItem(WIC.Security.AccessLevelTypeEnum.Print, WIC.Security.FeatureTypeEnum.FoodDistributionReports))
-        Dim roles As New WIC.Security.Roles
-        roles.Add(role)
-        Dim user As WIC.Security.IUser = WIC.Security.UserFactory.Create()
-        user.UserId = "clinic1"
-        Dim clinic As New WIC.Security.Location
-        clinic.AgencyId = "010"
-        clinic.ClinicId = "011"
-        WIC.Shared.Security.ApplicationManager.CurrentStaffMember = WIC.Security.StaffMemberFactory.Create(user, roles, clinic)
-        Dim messages As New List(Of String)
-        Try
-            Using reports As New DirectDistribution.frmGenerateReports(), clock As New System.Windows.Forms.Timer With {.Interval = 200}
-                AddHandler clock.Tick, Sub()
-                                           For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f IsNot reports).ToList()
-                                               If open.GetType().Name.Contains("MessageBox") Then messages.Add(CStr(open.GetType().GetField("msgbox_text", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic).GetValue(open)))
-                                               open.Close()
-                                           Next
-                                       End Sub
-                reports.Show()
-                Dim list As System.Windows.Forms.ListView = CType(reports.Controls.Find("lstReportSelection", True).Single(), System.Windows.Forms.ListView)
-                Assert.Equal({"Food Distribution Report - Agency"}, list.Items.Cast(Of System.Windows.Forms.ListViewItem)().Select(Function(i) i.Text))
-                list.Items(0).Selected = True
-                clock.Start()
-                GetType(DirectDistribution.frmGenerateReports).GetMethod("lstReportSelection_DoubleClick", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic).Invoke(reports, {list, EventArgs.Empty})
-                clock.Stop()
-            End Using
-        Finally
-            System.Threading.Thread.CurrentPrincipal = principal
-        End Try
-        Assert.Empty(messages)
+        Dim offered As String() = Nothing
+        Dim run As ProgramRun = ProgramRun.Run(
+            Sub()
+                Dim role As New WIC.Security.Role("Agency reports")
+                role.FeaturePermissionListItems.Add(New WIC.Security.FeaturePermissionListItem(WIC.Security.AccessLevelTypeEnum.Print, WIC.Security.FeatureTypeEnum.FoodDistributionReports))
+                Dim roles As New WIC.Security.Roles
+                roles.Add(role)
+                Dim user As WIC.Security.IUser = WIC.Security.UserFactory.Create()
+                user.UserId = "clinic1"
+                Dim clinic As New WIC.Security.Location
+                clinic.AgencyId = "010"
+                clinic.ClinicId = "011"
+                WIC.Shared.Security.ApplicationManager.CurrentStaffMember = WIC.Security.StaffMemberFactory.Create(user, roles, clinic)
+                Using reports As New DirectDistribution.frmGenerateReports()
+                    reports.Show()
+                    Dim list As System.Windows.Forms.ListView = CType(reports.Controls.Find("lstReportSelection", True).Single(), System.Windows.Forms.ListView)
+                    offered = list.Items.Cast(Of System.Windows.Forms.ListViewItem)().Select(Function(i) i.Text).ToArray()
+                    list.Items(0).Selected = True
+                    GetType(DirectDistribution.frmGenerateReports).GetMethod("lstReportSelection_DoubleClick", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic).Invoke(reports, {list, EventArgs.Empty})
+                End Using
+            End Sub)
+
+        Assert.Null(run.Exception)
+        Assert.Equal({"Food Distribution Report - Agency"}, offered)
+        Assert.Empty(run.Messages)
     End Sub
 
 End Class

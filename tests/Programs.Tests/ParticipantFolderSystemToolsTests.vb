@@ -49,32 +49,21 @@ Public Class ParticipantFolderSystemToolsTests
         ana.Member = New WIC.Participant.Member
         ana.Member.FirstName = "Ana" : ana.Member.MiddleInitial = "M" : ana.Member.LastName = "Rivera"
         folderType.GetField("mParticipant", flags).SetValue(folder, ana)
-        Dim role As New WIC.Security.Role("Reads item issuance")
-        role.FeaturePermissionListItems.Add(New WIC.Security.FeaturePermissionListItem(WIC.Security.AccessLevelTypeEnum.ReadAccess, WIC.Security.FeatureTypeEnum.IssueBreastfeedingItems))
-        Dim roles As New WIC.Security.Roles
-        roles.Add(role)
-        Dim user As WIC.Security.IUser = WIC.Security.UserFactory.Create()
-        user.UserId = "clinic1"
-        Dim principal As System.Security.Principal.IPrincipal = System.Threading.Thread.CurrentPrincipal
-        WIC.Shared.Security.ApplicationManager.CurrentStaffMember = WIC.Security.StaffMemberFactory.Create(user, roles, New WIC.Security.Location)
-        Dim shown As New List(Of String)
-        Dim alreadyOpen As List(Of System.Windows.Forms.Form) = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
-        Try
-            Using clock As New System.Windows.Forms.Timer With {.Interval = 200}
-                AddHandler clock.Tick, Sub()
-                                           For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Except(alreadyOpen).ToList()
-                                               shown.Add(If(open.GetType().Name.Contains("MessageBox"), "message", open.GetType().Name))
-                                               open.Close()
-                                           Next
-                                       End Sub
-                clock.Start()
+        Dim run As ProgramRun = ProgramRun.Run(
+            Sub()
+                Dim role As New WIC.Security.Role("Reads item issuance")
+                role.FeaturePermissionListItems.Add(New WIC.Security.FeaturePermissionListItem(WIC.Security.AccessLevelTypeEnum.ReadAccess, WIC.Security.FeatureTypeEnum.IssueBreastfeedingItems))
+                Dim roles As New WIC.Security.Roles
+                roles.Add(role)
+                Dim user As WIC.Security.IUser = WIC.Security.UserFactory.Create()
+                user.UserId = "clinic1"
+                WIC.Shared.Security.ApplicationManager.CurrentStaffMember = WIC.Security.StaffMemberFactory.Create(user, roles, New WIC.Security.Location)
                 folderType.GetMethod("IssueBreastfeedingItems").Invoke(folder, Nothing)
-                clock.Stop()
-            End Using
-        Finally
-            System.Threading.Thread.CurrentPrincipal = principal
-        End Try
-        Assert.Equal({"message"}, shown.Distinct())
+            End Sub)
+
+        Assert.Null(run.Exception)
+        Assert.Single(run.Messages)
+        Assert.Empty(run.Windows)
     End Sub
 
 End Class
