@@ -93,7 +93,7 @@ Partial Public Class frmParticipantList
     ''' The middle initial accepts letters only; unlike the name boxes, special characters are
     ''' rejected.
     ''' </summary>
-    Private Sub txtAuthRepMiddleinitial_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLastName.KeyPress, txtAuthRepMiddleInitial.KeyPress
+    Private Sub txtAuthRepMiddleinitial_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAuthRepMiddleInitial.KeyPress
         e.Handled = Not Utilities.IsAlphaCharacter(AscW(e.KeyChar))
     End Sub
 

@@ -166,4 +166,23 @@ Public Class ParticipantListTests
         Dim startDate As Date = CDate(later.Parameters.Single(Function(p) p.Name = "parReportStartDate").Value)
         Assert.True(startDate >= printed.AddDays(-1), startDate.ToString("o") & " is before " & printed.AddDays(-1).ToString("o"))
     End Sub
+
+    ''' <summary>P1 Find Participant (030 frmParticipantList): the last-name box takes a hyphen and an apostrophe as typed
+    ''' (O'NEIL-LEE), which the middle initial's letters-only filter dropped.</summary>
+    <Fact>
+    Public Sub TheLastNameBoxTakesAHyphenAndAnApostrophe()
+        Dim user As WIC.Security.IUser = WIC.Security.UserFactory.Create()
+        user.UserId = "clinic1"
+        WIC.Shared.Security.ApplicationManager.CurrentStaffMember = WIC.Security.StaffMemberFactory.Create(user, New WIC.Security.Roles, New WIC.Security.Location)
+        Using form As New ParticipantList.frmParticipantList()
+            Dim box = form.Controls.Find("txtLastName", True)(0)
+            Dim onKeyPress = GetType(System.Windows.Forms.Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim handled = {"-"c, "'"c}.Select(Function(c)
+                                                   Dim e As New System.Windows.Forms.KeyPressEventArgs(c)
+                                                   onKeyPress.Invoke(box, {e})
+                                                   Return e.Handled
+                                               End Function)
+            Assert.Equal({False, False}, handled)
+        End Using
+    End Sub
 End Class
