@@ -3,8 +3,9 @@
 -- 005 frmReportDialog of the master calendar): the participants' appointments (APPOINTMENT with a participant) of agency
 -- @AgencyId in the clinics listed in @Clinic (",011,012,": the caller puts a comma on each side) from @StartDATE through
 -- @EndDATE, with the clinic, the resource, the appointment type's description, the participant's name, disability and
--- high-risk marks and the household's telephone and need of an interpreter; by clinic, date, time and resource.
--- Parameters: @AgencyId varchar(6), @StartDATE date, @EndDATE date, @Clinic varchar(200)
+-- high-risk marks and the household's telephone and need of an interpreter; by clinic, date, time and resource. With
+-- @ResourceId above 0 only that resource's appointments, with @IsHighRisk only those of high-risk members.
+-- Parameters: @AgencyId varchar(6), @StartDATE date, @EndDATE date, @Clinic varchar(200), @ResourceId int, @IsHighRisk bit
 SET NOCOUNT ON;
 SELECT a.SERVICESITEID AS ServiceSiteID, a.AGENCYID AS AgencyId, CONVERT(varchar(10), a.APPOINTMENTDATE, 101) AS AppointmentDate,
        CAST(a.APPOINTMENTRESOURCEID AS varchar(10)) AS AppointmentResourceID, s.SERVICESITENAME AS ServiceSiteName,
@@ -20,4 +21,6 @@ LEFT JOIN APPOINTMENTTYPE t ON t.APPOINTMENTTYPEID = a.APPOINTMENTTYPEID
 WHERE a.AGENCYID = @AgencyId
   AND @Clinic LIKE '%,' || a.SERVICESITEID || ',%'
   AND date(a.APPOINTMENTDATE) BETWEEN date(@StartDATE) AND date(@EndDATE)
+  AND (@ResourceId <= 0 OR a.APPOINTMENTRESOURCEID = @ResourceId)
+  AND (@IsHighRisk = 0 OR m.HIGHRISK = 'Y')
 ORDER BY a.SERVICESITEID, a.APPOINTMENTDATE, a.APPOINTMENTTIME, r.NAME;

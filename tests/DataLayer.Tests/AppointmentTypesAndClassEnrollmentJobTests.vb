@@ -38,4 +38,21 @@ Public Class AppointmentTypesAndClassEnrollmentJobTests
         Assert.Equal({"62200011:Lee:Mia:P:62200001:5555550123", "62200012:Lee:Ava:C:62200001:5555550123"},
                      items.Select(Function(e) e.StateWicId & ":" & e.LastName & ":" & e.FirstName & ":" & e.WicCategory & ":" & e.HouseholdId & ":" & e.Telephone).OrderBy(Function(s) s))
     End Sub
+
+    ''' <summary>The Upcoming Appointments list (043 UpComingAppointments) asked for one resource's high-risk members holds
+    ''' those appointments only.</summary>
+    <Fact>
+    Public Sub TheUpcomingAppointmentsOfOneResourcesHighRiskMembersAreTheirsOnly()
+        AddHousehold("62300001")
+        AddMember("62300011", "62300001", "Mia", Today.AddYears(-25), "P")
+        AddMember("62300012", "62300001", "Ava", Today.AddYears(-2), "C")
+        Exec("UPDATE MEMBER SET HIGHRISK = 'Y' WHERE STATEWICID = '62300011'")
+        For Each a In {New With {.Id = 6231, .Wic = "62300011", .Resource = 1}, New With {.Id = 6232, .Wic = "62300011", .Resource = 2}, New With {.Id = 6233, .Wic = "62300012", .Resource = 2}}
+            Exec("INSERT INTO APPOINTMENT (APPOINTMENTID, AGENCYID, SERVICESITEID, APPOINTMENTDATE, APPOINTMENTTIME, APPOINTMENTTYPEID, APPOINTMENTRESOURCEID, STATEWICID, HOUSEHOLDID, DURATION, RESOURCECOLUMN, APPOINTMENTKEPT) VALUES ({0}, '010', '012', '{1:yyyy-MM-dd}', '0930', 2, {2}, '{3}', '62300001', 15, 1, 'N')", a.Id, Today.AddDays(23), a.Resource, a.Wic)
+        Next
+
+        Dim ds = New WIC.Calendar.UpComingAppointments(New WIC.Calendar.dsUpComingApp()).LoadUpcomingAppointments("010", "012", Today.AddDays(23), Today.AddDays(23), 2, True)
+
+        Assert.Equal({"62300011:2"}, ds.UpComingApp.Select(Function(r) r.StateWicID & ":" & r.AppointmentResourceID))
+    End Sub
 End Class

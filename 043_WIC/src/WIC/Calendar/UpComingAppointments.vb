@@ -39,6 +39,8 @@ Public Class UpComingAppointments
             cmd.Parameters.Add("@StartDATE", SqlDbType.Date).Value = startDate
             cmd.Parameters.Add("@EndDATE", SqlDbType.Date).Value = endDate
             cmd.Parameters.Add("@Clinic", SqlDbType.VarChar, 200).Value = clinicIds
+            cmd.Parameters.Add("@ResourceId", SqlDbType.Int).Value = resourceId
+            cmd.Parameters.Add("@IsHighRisk", SqlDbType.Bit).Value = isHighRisk
             cmd.CommandType = CommandType.StoredProcedure
             With da
                 .SelectCommand = cmd
