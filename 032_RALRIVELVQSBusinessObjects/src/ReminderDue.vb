@@ -78,7 +78,7 @@ Public Class ReminderDue
 
    Protected Overrides Sub InitObject()
 
-      FieldMappings = SurveyMapping.GetMappings()
+      FieldMappings = ReminderDueMapping.GetMappings()
       FieldValues.Load(FieldMappings)
 
       'Objects members

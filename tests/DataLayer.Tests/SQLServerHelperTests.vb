@@ -164,4 +164,16 @@ Public Class SQLServerHelperTests
         Assert.Contains("CountyId = 7", filter.ToString(mappings))
     End Sub
 
+    <Fact>
+    Public Sub AReminderDueIsSavedToTheRemindersTable()
+        Dim helper = mServer.NewHelper()
+        Dim reminder As New RALRIVEL.VQS.BusinessObjects.ReminderDue()
+        reminder.InviteeEmailAddr = "ana@example.org"
+        reminder.SurveyID = 4
+        reminder.DueDate = Date.Today
+        helper.Save(reminder)
+
+        Assert.Equal("ana@example.org", helper.ExecuteScalar("SELECT INVITEEEMAILADDR FROM VqsReminderDue WHERE SURVEYID = 4"))
+    End Sub
+
 End Class
