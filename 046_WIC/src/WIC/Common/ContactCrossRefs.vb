@@ -3,11 +3,11 @@ Namespace WIC.Common
         Inherits DRALENIA.BPDS.BusinessObjectCollection
 
 
-        Default Public Overloads Property Item(ByVal index As Integer) As Contact
+        Default Public Overloads Property Item(ByVal index As Integer) As ContactCrossRef
             Get
-                Return CType(MyBase.Item(index), Contact)
+                Return CType(MyBase.Item(index), ContactCrossRef)
             End Get
-            Set(ByVal Value As Contact)
+            Set(ByVal Value As ContactCrossRef)
                 MyBase.Item(index) = Value
             End Set
         End Property
