@@ -176,4 +176,12 @@ Public Class SQLServerHelperTests
         Assert.Equal("ana@example.org", helper.ExecuteScalar("SELECT INVITEEEMAILADDR FROM VqsReminderDue WHERE SURVEYID = 4"))
     End Sub
 
+    <Fact>
+    Public Sub AConsignedSerialRangeIsSavedToTheConsignmentTable()
+        Dim helper = mServer.NewHelper()
+        helper.Save(New FoodInstrumentSerialConsignment With {.MachineId = "CLINIC-LAPTOP1", .StartingId = 5001, .ProgramCode = "W", .DeliverySystemType = "E", .EndingId = 5100})
+
+        Assert.Equal(5100, CInt(helper.ExecuteScalar("SELECT ENDINGID FROM FOODINSTRUMENTSERIALCONSIGNMENT WHERE MACHINEID = 'CLINIC-LAPTOP1'")))
+    End Sub
+
 End Class

@@ -14,6 +14,7 @@ Namespace WIC.Common.Mapping
             Dim fm As New FieldMappings
 
             With fm
+                .TableName = "FOODINSTRUMENTCONSIGNMENT"
                 .Add(New FieldMapping("MachineId", "MACHINEID", True, "String", DataType.String, 100))
                 ' The property type is "Decimal" but the DataType is Int32. IDs above
                 ' 2,147,483,647 do not fit the declared column type.

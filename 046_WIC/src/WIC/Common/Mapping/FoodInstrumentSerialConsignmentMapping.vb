@@ -15,6 +15,7 @@ Namespace WIC.Common.Mapping
             Dim fm As New FieldMappings
 
             With fm
+                .TableName = "FOODINSTRUMENTSERIALCONSIGNMENT"
                 .Add(New FieldMapping("MachineId", "MACHINEID", True, "String", DataType.String, 100))
                 .Add(New FieldMapping("StartingId", "STARTINGID", True, "Decimal", DataType.Int32))
                 ' These two column names are mixed case, unlike the upper-case columns around
