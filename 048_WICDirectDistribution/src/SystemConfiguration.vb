@@ -234,9 +234,14 @@ Public Class SystemConfiguration
                 strSQL = strSQL & "ModifyUserID = '" & SqlSafe(strUserId) & "', "
                 strSQL = strSQL & "ModifyDtTm = getdate(), "
                 strSQL = strSQL & "ModifyFlag = '" & SqlSafe(ModifyFlag) & "' "
+                strSQL = strSQL & "WHERE LocationID = @LocationID"
 
                 'Execute the command
-                DBHelper.ExecuteScalar(strSQL)
+                Using cmd As New SqlCommand(strSQL)
+                    cmd.Parameters.Add("@LocationID", SqlDbType.Int).Value = LocationID
+                    If DBHelper.inTransaction Then cmd.Transaction = DBHelper.Transaction
+                    WIC.Common.DBUtil.ExecuteNonQuery(cmd, DBHelper.DatabaseConnection)
+                End Using
 
             End If
 

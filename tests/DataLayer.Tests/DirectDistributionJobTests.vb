@@ -44,6 +44,21 @@ Public Class DirectDistributionJobTests
     End Sub
 
     <Fact>
+    Public Sub ACountersConfigurationSavedLeavesTheOtherLocationsConfigurations()
+        Dim helper = mServices.NewCentralHelper()
+        helper.ExecuteNonQuery("INSERT INTO DirectDistributionConfiguration (LocationID, AppName, ComputerName, ModifyFlag) VALUES (7, 'Counter A', 'PC07', ' '), (8, 'Counter B', 'PC08', ' ')")
+        Dim configuration As New WIC.DirectDistribution.dsSystemConfiguration()
+        configuration.DirectDistributionConfiguration.AddDirectDistributionConfigurationRow(7, "POS1", "Counter A2", "PC07", "FoodBank", "2.0", "N", "COM1", "9600", "", Now, "", Now, "U")
+        Try
+            ServiceInstance.DirectDistributionServices.SaveSystemConfiguration(configuration.GetXml())
+
+            Assert.Equal({"Counter A2", "Counter B"}, {helper.ExecuteScalar("SELECT AppName FROM DirectDistributionConfiguration WHERE LocationID = 7"), helper.ExecuteScalar("SELECT AppName FROM DirectDistributionConfiguration WHERE LocationID = 8")})
+        Finally
+            helper.ExecuteNonQuery("DELETE FROM DirectDistributionConfiguration WHERE LocationID IN (7, 8)")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ACheckoutRedeemsTheItemsOfTheFoodInstrumentAndLeavesTheRest()
         Dim upcs As New WIC.DirectDistribution.dsRedeemedFoodItems()
         upcs.ReadXml(New IO.StringReader(ServiceInstance.DirectDistributionServices.LoadDirectDistributionActiveUpcs()))
