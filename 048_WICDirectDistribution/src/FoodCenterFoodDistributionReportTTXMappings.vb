@@ -30,7 +30,7 @@ Public Class FoodCenterFoodDistributionReportTTXMappings
         If ReportType = CrystalReportTypeEnum.FoodCenterDistribution Then
             If ReportBy = "Detail" Then
                 SubName = "UPC Detail by Food Center"
-                ID = "DD009"
+                ID = "DD005"
             Else
                 SubName = "UPC Summary by Food Center"
                 ID = "DD006"

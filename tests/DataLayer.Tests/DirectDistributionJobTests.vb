@@ -59,6 +59,13 @@ Public Class DirectDistributionJobTests
     End Sub
 
     <Fact>
+    Public Sub TheFoodCentersDetailReportHasAnIdOfItsOwn()
+        Dim byCenter As New WIC.DirectDistribution.FoodCenterFoodDistributionReportTTXMappings(WIC.Common.CrystalReportTypeEnum.FoodCenterDistribution, "11/2026", Nothing, "clinic1", New DataSet(), "Detail")
+        Dim byState As New WIC.DirectDistribution.FoodCenterFoodDistributionReportTTXMappings(WIC.Common.CrystalReportTypeEnum.StateFoodDistribution, "11/2026", Nothing, "clinic1", New DataSet(), "Detail")
+        Assert.NotEqual(byState.ID, byCenter.ID)
+    End Sub
+
+    <Fact>
     Public Sub ACheckoutRedeemsTheItemsOfTheFoodInstrumentAndLeavesTheRest()
         Dim upcs As New WIC.DirectDistribution.dsRedeemedFoodItems()
         upcs.ReadXml(New IO.StringReader(ServiceInstance.DirectDistributionServices.LoadDirectDistributionActiveUpcs()))
