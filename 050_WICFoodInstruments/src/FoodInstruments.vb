@@ -1456,16 +1456,16 @@ Public Class FoodInstruments
     End Property
 
     ''' <summary>
-    ''' Returns True only when no instrument in the set lacks a voided date and at least one
-    ''' instrument counts as unpaid. An empty collection returns False because Paid stays True.
+    ''' Returns True only when no instrument counted as unpaid lacks a voided date and at least
+    ''' one instrument counts as unpaid. An empty collection returns False because Paid stays True.
     ''' Example: three instruments that are not direct shipment, all voided, give True. The same
     ''' three with one not voided give False. Two direct-shipment instruments, both paid and
     ''' voided, give False because Paid is never cleared.
     ''' </summary>
     Public Function AllUnpaidInstrumentsVoided() As Boolean
 
-        ' Set True when an instrument with no voided date is found. True here always makes the
-        ' function return False.
+        ' Set True when an unpaid instrument with no voided date is found. True here always makes
+        ' the function return False.
         Dim AllVoided As Boolean = False
         ' Starts True, so a set with nothing counted as unpaid returns False. Any instrument
         ' that is not direct shipment clears it, and so does a direct-shipment instrument
@@ -1491,9 +1491,9 @@ Public Class FoodInstruments
                 If currentFI.PaidDate = Nothing Then
                     Paid = False
                 End If
-                ' This check runs for paid and unpaid direct-shipment instruments alike, so a
-                ' paid instrument with no voided date also stops the loop and gives False.
-                If currentFI.VoidedDate = Nothing Then 'Not Voided
+                ' Only an unpaid direct-shipment instrument with no voided date stops the loop
+                ' and gives False; a paid one is not checked.
+                If currentFI.PaidDate = Nothing AndAlso currentFI.VoidedDate = Nothing Then 'Not Voided
                     'At Least 1 Unpaid & NOT Voided state is Found***        
                     AllVoided = True
                     Exit For
@@ -1501,8 +1501,8 @@ Public Class FoodInstruments
             End If
         Next
 
-        ' Either an instrument without a voided date was found or nothing in the set counted
-        ' as unpaid. Both cases give False.
+        ' Either an unpaid instrument without a voided date was found or nothing in the set
+        ' counted as unpaid. Both cases give False.
         If AllVoided = True OrElse Paid = True Then
             Return False
         Else

@@ -50,6 +50,14 @@ Public Class BenefitsIssuanceTests
         Assert.True(search.Result)
     End Sub
 
+    <Fact>
+    Public Sub APaidDirectShipmentInstrumentLeftUnvoidedLeavesTheUnpaidOnesVoided()
+        Dim instruments As New WIC.FoodInstruments.FoodInstruments()
+        instruments.Add(New FoodInstrument With {.DeliverySystemType = WIC.Common.Enums.DeliverySystemType.DirectShipment, .VoidedDate = #12/1/2026#})
+        instruments.Add(New FoodInstrument With {.DeliverySystemType = WIC.Common.Enums.DeliverySystemType.DirectShipment, .PaidDate = #11/20/2026#})
+        Assert.True(instruments.AllUnpaidInstrumentsVoided())
+    End Sub
+
 End Class
 
 Public Class VendorStatusTests
