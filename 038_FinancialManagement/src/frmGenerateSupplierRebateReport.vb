@@ -83,8 +83,8 @@ Public Class frmGenerateSupplierRebateReport
             ElseIf rdoExportasExcel.Checked Then
                 Return OutputDestination.SpreadSheet
             Else
-                ' Display on Screen falls through to here, so it maps to DefaultPrinter.
-                Return OutputDestination.DefaultPrinter
+                ' Display on Screen falls through to here, so it maps to the viewer.
+                Return OutputDestination.Viewer
             End If
 
         End Get

@@ -89,6 +89,14 @@ Public Class FinancialReportsDialogJobTests
         Assert.Contains(">36<", workbook)
     End Sub
 
+    ''' <summary>Fm4 Supplier Rebate Report, Display on Screen (the dialog's default): the report goes to the viewer.</summary>
+    <Fact>
+    Public Sub TheSupplierRebateReportShownOnScreenGoesToTheViewer()
+        Using dialog As New frmGenerateSupplierRebateReport(False)
+            Assert.Equal(WIC.Reporting.OutputDestination.Viewer, dialog.ReportDestination)
+        End Using
+    End Sub
+
     ''' <summary>
     ''' Fm4 Food Instruments Rejected for Payment: a shipped formula check the bank rejected in the month (the rejection the
     ''' paid file saves) is listed with its clinic and the rejection reason's name.
