@@ -178,7 +178,7 @@ Public Class frmNaturalAccountsList
                             row(0) = .NaturalAccountCode
                             row(1) = .NaturalAccountName
                             ' Financial account type
-                            row(2) = WIC.LocalCache.Dictionary.GetListItemDescription(CType(NormalBalanceColumnWidth, WIC.LocalCache.Dictionary.DictionaryCategoryEnum), .FinancialAccountTypeCode, False)
+                            row(2) = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.FinancialAccountType, .FinancialAccountTypeCode, False)
                             ' Normal balance
                             row(3) = WIC.LocalCache.Dictionary.GetListItemDescription(WIC.LocalCache.Dictionary.DictionaryCategoryEnum.NormalAccountBalances, .NormalAccountBalanceCode, False)
                             ' Booleans are shown as "Yes" or "No" text, since every table column
