@@ -374,8 +374,8 @@ Public Class frmSelectRebateProducts
         Dim i As Integer
 
         Try
-            If Not (dgSelectRebateProducts.Item(dgSelectRebateProducts.CurrentCell.RowNumber, 3) = "No") Then
-                dgSelectRebateProducts.Item(dgSelectRebateProducts.CurrentCell.RowNumber, 3) = "No"
+            If Not (dgSelectRebateProducts.Item(dgSelectRebateProducts.CurrentCell.RowNumber, 4) = "No") Then
+                dgSelectRebateProducts.Item(dgSelectRebateProducts.CurrentCell.RowNumber, 4) = "No"
 
                 mTranslator = New Translator
                 selectedAgreementItem = New RebateAgreementItem

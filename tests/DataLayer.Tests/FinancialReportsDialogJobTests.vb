@@ -123,6 +123,40 @@ Public Class FinancialReportsDialogJobTests
     End Sub
 
     ''' <summary>
+    ''' Rebate agreement's Select Products (038 frmSelectRebateProducts): Deselect on a product not selected (no saved
+    ''' prescription) leaves the agreement as it is, with no error, while another product is selected.
+    ''' </summary>
+    <Fact>
+    Public Sub DeselectOnAProductNotSelectedLeavesTheAgreement()
+        Dim central = mServices.NewCentralHelper()
+        For Each sql As String In {
+            "INSERT INTO REBATEMFCTRPRODUCT (SUPPLIERID, PRODUCTID, BASEFOODCATEGORYID, UOMCD, PRODUCTDESC) VALUES (9, 91, 'A', 'CAN', 'Soy formula')",
+            "INSERT INTO REBATEMFCTRPRODUCT (SUPPLIERID, PRODUCTID, BASEFOODCATEGORYID, UOMCD, PRODUCTDESC) VALUES (9, 92, 'A', 'CAN', 'Rice formula')",
+            "INSERT INTO REBATEAGREEMENTITEM (SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, REBATEPERUNIT) VALUES (9, 9, 9, 91, 2)",
+            "INSERT INTO REBATEAGREEMENTITEMRX (SUPPLIERID, AGREEMENTID, SCHEDULEID, PRODUCTID, DISTRIBUTIONITEMID) VALUES (9, 9, 9, 91, 203)"}
+            central.ExecuteNonQuery(sql)
+        Next
+        Dim boxes As Integer = 0
+        Using dialog As New frmSelectRebateProducts() With {.SelectedAgreement = New WIC.FinancialManagement.RebateAgreement With {.SupplierId = 9, .AgreementId = 9, .BaseFoodCategoryId = "A"}, .ScheduleId = 9},
+              user As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler user.Tick, Sub()
+                                      For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToArray()
+                                          boxes += 1
+                                          box.Close()
+                                      Next
+                                  End Sub
+            user.Start()
+            dialog.Show()
+            Dim grid = CType(dialog.Controls.Find("dgSelectRebateProducts", True).Single(), WIC.Windows.Common.DataGrid)
+            grid.SelectRow(Enumerable.Range(0, 2).Single(Function(r) CStr(grid(r, 3)) = "92"))
+            CType(dialog.Controls.Find("btnDeselect", True).Single(), Windows.Forms.Button).PerformClick()
+        End Using
+
+        Assert.Equal(0, boxes)
+        Assert.Equal(2L, CLng(central.ExecuteScalar("SELECT (SELECT COUNT(*) FROM REBATEAGREEMENTITEM WHERE SUPPLIERID = 9) + (SELECT COUNT(*) FROM REBATEAGREEMENTITEMRX WHERE SUPPLIERID = 9)")))
+    End Sub
+
+    ''' <summary>
     ''' Runs a workbook writer and reads the workbook it leaves in Output/FinancialStatements. The writers build their
     ''' template and output folders on the domain's base folder, which in the program ends with a separator; the test host's
     ''' domain has none under Mono, so it is given the base folder the program has while the writer runs.
