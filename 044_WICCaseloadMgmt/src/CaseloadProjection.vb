@@ -1577,7 +1577,7 @@ Public Class CaseloadProjection
                 End Select
 
                 stSql = stSql & Space(12) & "'09'                       AS LineNumber," & vbCrLf
-                stSql = stSql & Space(12) & "' AVG RDMD CHK COST-C/O'   AS LineDescription, " & vbCrLf
+                stSql = stSql & Space(12) & "' AVG RDMD CHK COST-30D  ' AS LineDescription, " & vbCrLf
 
                 For idx = 10 To 12
                     stSql = stSql & Space(12) & "' '" & _
@@ -1698,7 +1698,7 @@ Public Class CaseloadProjection
                 End Select
 
                 stSql = stSql & Space(12) & "'10'                       AS LineNumber," & vbCrLf
-                stSql = stSql & Space(12) & "' AVG RDMD CHK COST-30D  ' AS LineDescription, " & vbCrLf
+                stSql = stSql & Space(12) & "' AVG RDMD CHK COST-C/O'   AS LineDescription, " & vbCrLf
 
                 For idx = 10 To 12
                     stSql = stSql & Space(12) & "' '" & _

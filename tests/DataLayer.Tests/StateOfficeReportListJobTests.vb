@@ -89,6 +89,16 @@ Public Class StateOfficeReportListJobTests
     End Sub
 
     ''' <summary>
+    ''' Caseload Management Projection System: each average redeemed check cost line shows the cost its label names.
+    ''' </summary>
+    <Fact>
+    Public Sub TheCaseloadProjectionsAverageCostLinesShowTheCostsTheyName()
+        Exec("INSERT INTO CaseLoadProjection (AgencyID, ServiceSiteId, ReportYear, ReportMonth, AvgRdmdFICost30D, AvgRdmdFICostCO) VALUES ('010', '012', '{0:yyyy}', '{0:MM}', 1.25, 2.5)", mMonth)
+        Dim projection = ReportRows(ServiceInstance.CaseLoadServices().GetCaseloadProjectionReportData(InvokedFromTypeEnum.WIC, mMonth.Month, mMonth.Year, "", StateOfficeReportEnum.State, "State"))
+        Assert.Equal({"AVG RDMD CHK COST-30D:1.25", "AVG RDMD CHK COST-C/O:2.50"}, projection.Where(Function(r) CStr(r("LineNumber")) = "09" OrElse CStr(r("LineNumber")) = "10").Select(Function(r) Trim(CStr(r("LineDescription"))) & ":" & CDec(r(MonthName(mMonth.Month, True) & "Cnt")).ToString("0.00")))
+    End Sub
+
+    ''' <summary>
     ''' Redeemed Food Instruments/Expenditures at the state: the month's redeemed dollars keep their cents.
     ''' </summary>
     <Fact>
