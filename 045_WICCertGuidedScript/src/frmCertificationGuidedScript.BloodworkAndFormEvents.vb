@@ -335,7 +335,7 @@ Partial Public Class frmCertificationGuidedScript
                 Me.picDietIntake.Location = New Point(38, 151)
                 Me.picRiskfactors.Location = New Point(38, 179)
                 Me.lnkEBTHouseholdDemo.Location = New Point(76, 52)
-                Me.lnkHealthInformation.Location = New Point(76, RiskFactorIdWidth)
+                Me.lnkHealthInformation.Location = New Point(76, 80)
                 Me.lnkHWB.Location = New Point(76, 104)
                 Me.lnkImmunizations.Location = New Point(76, 132)
                 Me.lnkVENA.Location = New Point(76, 160)

@@ -398,7 +398,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                 picRiskfactors.Location = New System.Drawing.Point(38, 179)
 
                 lnkEBTHouseholdDemo.Location = New System.Drawing.Point(76, 52)
-                lnkHealthInformation.Location = New System.Drawing.Point(76, RiskFactorIdWidth)
+                lnkHealthInformation.Location = New System.Drawing.Point(76, 80)
                 lnkHWB.Location = New System.Drawing.Point(76, 104)
                 lnkImmunizations.Location = New System.Drawing.Point(76, 132)
                 lnkVENA.Location = New System.Drawing.Point(76, 160)

@@ -316,7 +316,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         '
         Me.lnkFoodPrescription.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkFoodPrescription.LinkColor = System.Drawing.Color.Black
-        Me.lnkFoodPrescription.Location = New System.Drawing.Point(360, RiskFactorIdWidth)
+        Me.lnkFoodPrescription.Location = New System.Drawing.Point(360, 80)
         Me.lnkFoodPrescription.Name = "lnkFoodPrescription"
         Me.lnkFoodPrescription.Size = New System.Drawing.Size(176, 17)
         Me.lnkFoodPrescription.TabIndex = 9
@@ -382,7 +382,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
         '
         Me.lnkHWB.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lnkHWB.LinkColor = System.Drawing.Color.Black
-        Me.lnkHWB.Location = New System.Drawing.Point(76, RiskFactorIdWidth)
+        Me.lnkHWB.Location = New System.Drawing.Point(76, 80)
         Me.lnkHWB.Name = "lnkHWB"
         Me.lnkHWB.Size = New System.Drawing.Size(176, 17)
         Me.lnkHWB.TabIndex = 3
