@@ -270,7 +270,7 @@ Partial Public Class frmCertificationGuidedScript
 
                                     Dim passedAgencies As Agencies = New Agencies
                                     Dim thisAgency As New Agency
-                                    Dim agencyid As String = ""
+                                    Dim agencyid As String = ApplicationManager.CurrentStaffMember.Location.AgencyId
                                     Dim spanishInd As Boolean
                                     Dim countyMunicipalities As New LocalMunicipalities()
                                     Dim localMunicipalitiesTemp As New LocalMunicipalities()

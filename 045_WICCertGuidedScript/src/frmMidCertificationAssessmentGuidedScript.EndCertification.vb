@@ -249,7 +249,7 @@ Partial Public Class frmMidCertificationAssessmentGuidedScript
                                     Dim reportPar As Reporting.ReportParameter = New Reporting.ReportParameter()
                                     agencys = New Utilities.Agencies
                                     agencyInstance = New Utilities.Agency
-                                    agencyid = ""
+                                    agencyid = ApplicationManager.CurrentStaffMember.Location.AgencyId
                                     temp = New LocalReferenceData()
                                     temp.GetData(LocalReferenceData.TableEnum.Agencies, Utilities.Mapping.AgencyMapping.GetMappings, agencys, Nothing, False)
                                     ' If no agency matches, the report takes the agency fields
