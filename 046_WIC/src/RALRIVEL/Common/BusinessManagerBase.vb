@@ -78,11 +78,10 @@ Namespace WIC.Common
 				Throw New Exception("An exception occured in executing the SQL and converting to dataset. Please contact the Help Desk " & ex.Message)
 			Finally
 				da.Dispose()
-				' By default this closes and disposes the connection held by DBHelper. Pass False
-				' when several calls must share the same connection.
+				' By default this closes the connection held by DBHelper (its getter reopens it). Pass
+				' False when several calls must share the same connection.
 				If CloseConnectionWhenDone = True AndAlso MySQLConnection IsNot Nothing Then
 					MySQLConnection.Close()
-					MySQLConnection.Dispose()
 				End If
 
 			End Try
