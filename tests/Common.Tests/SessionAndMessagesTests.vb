@@ -26,6 +26,22 @@ Public Class SessionSettingsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CachedSettingsKeepTheirNonAsciiText()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "SessionSettings-" & Guid.NewGuid().ToString("N") & ".xml")
+        IO.File.WriteAllText(file, "")
+        Try
+            Dim settings As New SessionSettings()
+            settings.VendorDocumentsFolder = "C:\Documents du vendeur\Caf" & ChrW(233)
+            settings.Save(file)
+            SessionSettings.Load(file)
+
+            Assert.Equal("C:\Documents du vendeur\Caf" & ChrW(233), SessionSettings.Load().VendorDocumentsFolder)
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
 End Class
 
 Public Class ResourceManagerTests

@@ -477,7 +477,7 @@ Public Class SessionSettings
                     str = Nothing
                 End If
             Else
-                Dim streamSettings As New MemoryStream(System.Text.Encoding.ASCII.GetBytes(mSettings))
+                Dim streamSettings As New StringReader(mSettings)
                 settings = x.Deserialize(streamSettings)
             End If
 
