@@ -12,6 +12,7 @@ Public Class SessionSettingsTests
             settings.SessionManager = "WicSessionManager.exe"
             settings.IsOnLine = False
             settings.InstallationType = SessionSettings.InstallationTypeEnum.Server
+            settings.VendorDocumentsFolder = "C:\Documents du vendeur\Caf" & ChrW(233)
             settings.Save(file)
 
             Dim loaded As SessionSettings = SessionSettings.Load(file)
@@ -21,21 +22,7 @@ Public Class SessionSettingsTests
             Assert.Equal("WicSessionManager.exe", loaded.SessionManager)
             Assert.False(loaded.IsOnLine)
             Assert.Equal(SessionSettings.InstallationTypeEnum.WebServer, loaded.InstallationType)
-        Finally
-            IO.File.Delete(file)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub CachedSettingsKeepTheirNonAsciiText()
-        Dim file As String = Path.Combine(Path.GetTempPath(), "SessionSettings-" & Guid.NewGuid().ToString("N") & ".xml")
-        IO.File.WriteAllText(file, "")
-        Try
-            Dim settings As New SessionSettings()
-            settings.VendorDocumentsFolder = "C:\Documents du vendeur\Caf" & ChrW(233)
-            settings.Save(file)
-            SessionSettings.Load(file)
-
+            ' The settings read again from the text kept after the file's load keep their non-ASCII characters.
             Assert.Equal("C:\Documents du vendeur\Caf" & ChrW(233), SessionSettings.Load().VendorDocumentsFolder)
         Finally
             IO.File.Delete(file)
