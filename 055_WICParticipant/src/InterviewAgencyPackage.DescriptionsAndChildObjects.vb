@@ -242,7 +242,7 @@ Partial Public Class InterviewAgencyPackage
             End If
 
             Dim questionType As String = LocalCache.ReferenceDictionary.QuestionType.GetDescription(Item.QuestionType)
-            Dim answerDescription As String = LocalCache.ReferenceDictionary.QuestionType.GetDescription(Item.AnswerType)
+            Dim answerDescription As String = LocalCache.ReferenceDictionary.AnswerType.GetDescription(Item.AnswerType)
 
             ' NameIncludesID also turns on the fallback name, so the ID is never shown next to an
             ' empty name.

@@ -114,6 +114,14 @@ Public Class SystemAdminJobTests
         Assert.Equal("Iron & folic acid every day?", Assert.Single(saved.QuestionTexts).Description)
     End Sub
 
+    ''' <summary>Maintain Local Nutrition Assessment Questions: a question's answer type is described from the answer types.</summary>
+    <Fact>
+    Public Sub AQuestionsAnswerTypeIsDescribedAsAnAnswerType()
+        Dim question As New WIC.Common.InterviewQuestion() : question.QuestionType = "MC" : question.AnswerType = "SR"
+        Dim descriptions = New WIC.Participant.InterviewAgencyPackage().GetDescriptions(question)
+        Assert.Equal("Single response", descriptions.Cast(Of WIC.Common.KeyValuePair)().Single(Function(p) p.Key = "AnswerType").Value)
+    End Sub
+
     ''' <summary>Y2: an agency program saved under a state program and an organization, as Programs saves it, is in the
     ''' list the program tree is drawn from (V_REFERRAL_ITEMS is a view of the saved programs) and among the agency's
     ''' programs a clinic program may link to (V_AGENCYPROGRAM_LOCATION).</summary>
