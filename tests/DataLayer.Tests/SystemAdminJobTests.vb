@@ -122,6 +122,16 @@ Public Class SystemAdminJobTests
         Assert.Equal("Single response", descriptions.Cast(Of WIC.Common.KeyValuePair)().Single(Function(p) p.Key = "AnswerType").Value)
     End Sub
 
+    ''' <summary>An interview agency row inserted through its mappings (its values loaded from them, which its InitObject
+    ''' leaves undone) takes the next key of InterviewAgency.</summary>
+    <Fact>
+    Public Sub AnInterviewAgencyRowInsertedTakesTheNextKey()
+        Dim agency As New WIC.Participant.InterviewAgency() : agency.AgencyID = "010" : agency.WICStatus = "C"
+        agency.FieldValues.Load(agency.FieldMappings)
+        Call New WIC.Participant.ParticipantManager().DBHelper.Save(agency)
+        Assert.NotEqual(0, agency.InterviewAgencyID)
+    End Sub
+
     ''' <summary>Y2: an agency program saved under a state program and an organization, as Programs saves it, is in the
     ''' list the program tree is drawn from (V_REFERRAL_ITEMS is a view of the saved programs) and among the agency's
     ''' programs a clinic program may link to (V_AGENCYPROGRAM_LOCATION).</summary>

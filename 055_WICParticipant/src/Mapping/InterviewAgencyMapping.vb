@@ -21,7 +21,7 @@ Public Class InterviewAgencyMapping
 
             ' Only this mapping passes True as the third argument.
             .Add(New FieldMapping("InterviewAgencyID", "InterviewAgencyID", _
-                                  True, "Int32", DataType.Integer))
+                                  True, "Int32", DataType.Integer, InterviewAgencyIDGenerator))
 
             ' InterviewID is the only field typed CriteriaOnly.
             .Add(New FieldMapping("InterviewID", "InterviewID", False, "Int32", _
