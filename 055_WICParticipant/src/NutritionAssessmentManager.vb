@@ -282,7 +282,7 @@ Public Class NutritionAssessmentManager
     ''' <param name="DbHelper"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Shared Function GetNextValue(ByVal pTableName As Integer, _
+    Public Shared Function GetNextValue(ByVal pTableName As String, _
                                         Optional ByVal DbHelper As BPDS.DataAccess.DBHelper = Nothing) As Integer
         Dim nextValue As Integer
         Dim sOutputParameter As String

@@ -38,4 +38,12 @@ Public Class NutritionAssessmentContactJobTests
         Assert.Equal({"5572 three cups"}, package.ShortAnswers.Cast(Of WIC.Common.InterviewShortAnswer)().Select(Function(a) a.ID & " " & a.Description))
         Assert.Equal({"5573 eats well"}, package.Comments.Cast(Of WIC.Common.InterviewComment)().Select(Function(c) c.ID & " " & c.Description))
     End Sub
+
+    ''' <summary>A new contact's id reserved from the database (GetNextNutritionAssessmentValue offline): each call reserves the next one.</summary>
+    <Fact>
+    Public Sub ANewContactsIdIsReservedFromTheDatabase()
+        Dim first = Instance.ParticipantServicesAgent().GetNextNutritionAssessmentValue(GetType(NutritionAssessmentContact).Name)
+
+        Assert.Equal(first - 1, Instance.ParticipantServicesAgent().GetNextNutritionAssessmentValue(GetType(NutritionAssessmentContact).Name))
+    End Sub
 End Class
