@@ -565,12 +565,13 @@ Partial Public Class ParticipantManager
             ' placeholder replacement, so each placeholder string below must match the stored
             ' text exactly, quotes included.
             Dim sql As String = DBHelper.ExecuteScalar("select SQLTEXT2 from V_PARTICIPANT_HIGHRISK")
-            If rBy = StateOfficeReportEnum.ByAgency Then
+            ' By clinic, the chosen clinics belong to the chosen agency, so its condition stays too.
+            If rBy = StateOfficeReportEnum.ByAgency OrElse rBy = StateOfficeReportEnum.ByClinic Then
                 ' Single quotes in agencyId are doubled so the value stays inside the quoted
                 ' '{AGENCYID}' literal. For example, O'X becomes O''X.
                 sql = sql.Replace("{AGENCYID}", Replace(agencyId, "'", "''"))
             Else
-                ' For reports not run by agency, the whole agency condition is removed. This
+                ' For reports not run by agency or clinic, the whole agency condition is removed. This
                 ' only works if the stored text contains this exact fragment, spacing and case
                 ' included; otherwise it is left as is.
                 sql = sql.Replace("AND MEMBER.AGENCYID='{AGENCYID}'", "")
@@ -584,6 +585,8 @@ Partial Public Class ParticipantManager
             ds = DBHelper.ExecuteDataSet(sql)
             dt = ds.Tables(0)
             For Each row As DataRow In dt.Rows
+                ' By clinic, only the rows of the clinics in the comma list clinicIds are kept.
+                If rBy = StateOfficeReportEnum.ByClinic AndAlso Array.IndexOf(Split(clinicIds, ","), row("CLINICID").ToString()) < 0 Then Continue For
 
                 participantsHighRiskSummary = New ParticipantsHighRiskSummaryItem()
                 ' Null columns are skipped, so the item keeps its default value for that

@@ -82,6 +82,20 @@ Public Class ParticipantReportJobTests
     End Sub
 
     <Fact>
+    Public Sub HighRiskSummaryByClinicCountsOnlyTheChosenClinic()
+        Dim certified = Today.AddMonths(-2)
+        AddHousehold("10000065")
+        AddMember("20000065", "10000065", "Mia", Today.AddYears(-30), "P", 65, Today.AddMonths(6))
+        AddMember("20000066", "10000065", "Noa", Today.AddYears(-31), "P", 66, Today.AddMonths(6))
+        Exec("UPDATE MEMBER SET SERVICESITEID = '012' WHERE STATEWICID = '20000066'")
+        For Each id In {65, 66}
+            Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, HIGHRISK, AGENCYID, SERVICESITEID) VALUES ({0}, '200000{0}', '{1:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '{2:yyyy-MM-dd}', 'Y', '010', '011')", id, certified, Today.AddMonths(6))
+        Next
+        Dim summary = New WIC.Participant.ParticipantManager().GetHighRiskParticipantsSummary("010", "012", certified.Month, certified.Year, StateOfficeReportEnum.ByClinic).Cast(Of WIC.Participant.ParticipantsHighRiskSummaryItem)()
+        Assert.Equal({"012:1:0"}, summary.Select(Function(i) i.ClinicID & ":" & i.ParticipantsWithoutAppointment & ":" & i.ParticipantsWithAppointment))
+    End Sub
+
+    <Fact>
     Public Sub PeerCounselorContactReportsListTheUncontactedMotherAndCountThePregnancyMonths()
         AddHousehold("10000061")
         AddMember("20000061", "10000061", "Mae", Today.AddYears(-25), "B")
