@@ -434,14 +434,14 @@ Partial Public Class ParticipantManager
                     certification.CertificationId = certificationId
                     DBHelper.Load(certification)
 
-                    ' A valid certification is terminated with the fixed No_Longer_Participating
-                    ' reason, and the member is flagged as terminated. Otherwise the certification
+                    ' A valid certification is terminated with the reason passed in, and the
+                    ' member is flagged as terminated. Otherwise the certification
                     ' is only marked ineligible, and the member is left alone unless a pending
                     ' certification exists.
                     If certification.IsValid = True Then
 
                         certification.TerminationDate = terminationDate
-                        certification.TerminationReasonCode = WIC.Participant.Constants.FDTermination.No_Longer_Participating
+                        certification.TerminationReasonCode = terminationReason
                         member.TerminatedDate = terminationDate
                         member.IsTerminated = True
                         isNeedToSaveMember = True

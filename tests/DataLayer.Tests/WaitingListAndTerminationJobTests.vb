@@ -157,6 +157,19 @@ Public Class TerminationJobTests
         Assert.Equal(String.Empty, agent.GetCertification(1).TerminationReasonCode.Trim())
     End Sub
 
+    ''' <summary>F3 an income screening that finds the household over income (055 SaveIncomeContact) ends her valid
+    ''' certification for the reason it passes, Ineligible ("3").</summary>
+    <Fact>
+    Public Sub ACertificationEndedForIncomeKeepsTheReasonPassed()
+        AddHousehold("10000013")
+        AddMember("20000013", "10000013", "Ivy", Today.AddYears(-3), "C", 13, Today.AddMonths(5))
+        Exec("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTEFFECTIVEDATE, CERTENDDATE, CERTASSIGNEDPRIORITY, AGENCYID, SERVICESITEID, CERTWICSTATUS, PHYSICALLYPRESENT, HIGHRISK, CREATEUSERID, CREATEDTTM, UPDATERECORD) VALUES (13, '20000013', '{0:yyyy-MM-dd}', '{0:yyyy-MM-dd}', '{1:yyyy-MM-dd}', '3', '010', '011', 'C', 'Y', 'N', 'setup', '{0:yyyy-MM-dd}', 'N')", Today.AddMonths(-1), Today.AddMonths(5))
+
+        Call New ParticipantManager().TerminateCertification(13, Today, "3", False)
+
+        Assert.Equal("3", Instance.ParticipantServicesAgent().GetCertification(13).TerminationReasonCode)
+    End Sub
+
     ''' <summary>
     ''' F11 Generate Notice to PBF Mom (frmParticipantFolder.SetPbfMomMenuEnabledState): offered for a breastfeeding mother
     ''' whose infants' highest breastfeeding amount is "5", the amount the infant page sets as the list's some breastfeeding.
