@@ -69,7 +69,7 @@ Public MustInherit Class ParticipantUtils
 		Dim anemiaCutoffs As AnemiaCutoffs
 		Dim legalMunicipalitiesList As LegalMunicipalities
 
-		Dim smokingAmountId As Integer = 0
+		Dim smokingAmountId As Integer = New ParticipantManager().GetSmokingAmount(cigarettesPerDay)
 		Dim ld As LocalReferenceData = New LocalReferenceData
 
 		'Get all anemia cutoffs

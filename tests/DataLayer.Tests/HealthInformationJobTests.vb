@@ -182,4 +182,14 @@ Public Class HealthInformationJobTests
         Assert.True(participant.Woman.HasHistoryDiabetesMellitus)
     End Sub
 
+    ''' <summary>The anemia cut-off (055 ParticipantUtils.GetAnemiaCutoff) of a pregnant woman who smokes 15 cigarettes a day
+    ''' is that of her smoking band, not the non-smoker's.</summary>
+    <Fact>
+    Public Sub ASmokersAnemiaCutoffIsThatOfHerSmokingBand()
+        Exec("INSERT INTO SMOKINGAMOUNT (SMOKINGAMOUNTID, DESCRIPTION, MINIMUM, MAXIMUM) VALUES (1, '10 to 19', 10, 19)")
+        Exec("INSERT INTO ANEMIACUTOFF (WICSTATUS, AGECATEGORYID, ALTITUDEID, SMOKINGAMOUNTID, HEMATOCRITTHRESHOLD, HEMOGLOBINTHRESHOLD) VALUES ('P', '1', '', 0, 33, 11), ('P', '1', '', 1, 34, 11.3)")
+
+        Assert.Equal(11.3D, ParticipantUtils.GetAnemiaCutoff("P", "1", "9999", 15).HemoglobinThresholdValue)
+    End Sub
+
 End Class
