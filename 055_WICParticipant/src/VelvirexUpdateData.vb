@@ -272,7 +272,7 @@ Imports DRALENIA.BPDS
     Public Function AreThereAutomaticUpdates() As Boolean
         ' Gender and DOB are left out here and reported by AreThereApprovalUpdates instead. Race
         ' is compared by code, not by its description.
-        Return (mSpiritSSN <> mCommonSSN) Or (mSpiritFirstName <> mCommonFirstName) Or (mSpiritLastName <> mCommonLastName) Or (mSpiritRaceCode <> mCommonRaceCode)
+        Return (mSpiritSSN <> mCommonSSN) Or (mSpiritFirstName <> mCommonFirstName) Or (mSpiritLastName <> mCommonLastName) Or (mSpiritMI <> mCommonMI) Or (mSpiritRaceCode <> mCommonRaceCode)
     End Function
 
     Public Function AreThereApprovalUpdates() As Boolean
@@ -284,7 +284,7 @@ Imports DRALENIA.BPDS
 
     ''' <summary>
     ''' Builds the message shown before automatic updates are applied: a header, one line per
-    ''' differing field, then a closing sentence. It covers the same four fields as
+    ''' differing field, then a closing sentence. It covers the same five fields as
     ''' AreThereAutomaticUpdates. When nothing differs, the header and closing sentence are still
     ''' returned.
     ''' </summary>
@@ -300,6 +300,10 @@ Imports DRALENIA.BPDS
         End If
         If (mSpiritLastName <> mCommonLastName) Then
             DescriptionForAutomaticUpdates = DescriptionForAutomaticUpdates & vbCrLf & " Last name is now : " & mSpiritLastName & " and will become : " & mCommonLastName
+            n += 1
+        End If
+        If (mSpiritMI <> mCommonMI) Then
+            DescriptionForAutomaticUpdates = DescriptionForAutomaticUpdates & vbCrLf & " Middle initial is now : " & mSpiritMI & " and will become : " & mCommonMI
             n += 1
         End If
         If (mSpiritSSN <> mCommonSSN) Then
@@ -325,6 +329,7 @@ Imports DRALENIA.BPDS
         If (mSpiritSSN <> mCommonSSN) Then Member.SocialSecurityNumber = mCommonSSN
         If (mSpiritFirstName <> mCommonFirstName) Then Member.FirstName = mCommonFirstName
         If (mSpiritLastName <> mCommonLastName) Then Member.LastName = mCommonLastName
+        If (mSpiritMI <> mCommonMI) Then Member.MiddleInitial = mCommonMI
         If (mSpiritRaceCode <> mCommonRaceCode) Then Member.RaceEthnicityCode = mCommonRaceCode
         If (mSpiritGender <> mCommonGender) Then Member.GenderCode = mCommonGender
         ' Uses the same day-level comparison as AreThereApprovalUpdates. When the days differ, the

@@ -77,6 +77,18 @@ Public Class PotentialDuplicateParticipantsJobTests
         Assert.Equal("88", agent.SaveParticipant(ended).Member.AgencyId)
     End Sub
 
+    ''' <summary>The external system's details of a participant (055 VelvirexUpdateData) that differ from hers only in the
+    ''' middle initial are an automatic update, copied onto her member.</summary>
+    <Fact>
+    Public Sub AnExternalUpdateOfTheMiddleInitialIsAppliedAutomatically()
+        Dim update As New WIC.Participant.VelvirexUpdateData With {.SpiritFirstName = "ANN", .CommonFirstName = "ANN", .SpiritMI = "B", .CommonMI = "C"}
+        Dim member As New WIC.Participant.Member With {.MiddleInitial = "B"}
+
+        Assert.True(update.AreThereAutomaticUpdates())
+        update.ChangeMemberInternalValues(member)
+        Assert.Equal("C", member.MiddleInitial)
+    End Sub
+
 End Class
 
 ''' <summary>A pair resolved as duplicates (062 frmComparePotentialDuplicateParticipants) lists in the kept
