@@ -532,7 +532,7 @@ Partial Public Class ParticipantServicesAgent
             ' the "required" message. Only an empty string gets that message.
             If (StateWICId.Length = 0) Then
                 Throw New Exception("StateWICId is required. Operation cancelled.")
-            Else
+            ElseIf IsOnLine Then
                 Dim ErrNumber As String = String.Empty
                 Dim RetMsg As String = String.Empty
                 Dim sXMLOut As String
@@ -545,6 +545,10 @@ Partial Public Class ParticipantServicesAgent
                     translator.ReadXMLResponse(sXMLOut, certification, RetMsg, ErrNumber)
                     translator = Nothing
                 End If
+            Else
+                Dim participantManager As New ParticipantManager
+                certification = participantManager.GetCertificationByStartDate(StateWICId, StartDate)
+                participantManager = Nothing
             End If
 
         Catch ex As Exception

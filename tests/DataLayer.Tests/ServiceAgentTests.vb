@@ -20,4 +20,13 @@ Public Class ServiceAgentTests
         Assert.Equal(10, inventory.QuantityinStock)
     End Sub
 
+    <Fact>
+    Public Sub OfflineACertificationByItsStartDateComesFromTheLocalDatabase()
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO CERTCONTACT (CERTIFICATIONID, STATEWICID, CERTSTARTDATE, CERTWICSTATUS) VALUES (6901, '20006901', '2026-02-02', 'P')")
+
+        Dim certification = Instance.ParticipantServicesAgent().GetCertificationByStartDate("20006901", #2/2/2026#)
+
+        Assert.Equal(6901, certification.CertificationId)
+    End Sub
+
 End Class
