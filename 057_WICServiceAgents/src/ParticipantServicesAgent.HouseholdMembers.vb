@@ -251,7 +251,7 @@ Partial Public Class ParticipantServicesAgent
 				translator = New BPDS.DataAccess.Translator
 				StackTrace = String.Empty
 				Message = String.Empty
-				postpartumXML = ServiceInstance.ParticipantServices().GetPregnancyByStatewicid(statewicid)
+				postpartumXML = ServiceInstance.ParticipantServices().GetPostpartumByStatewicid(statewicid)
 
 				If (postpartumXML.Length > 0) Then
 					postpartum = New Participant.Postpartum

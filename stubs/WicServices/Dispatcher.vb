@@ -48,7 +48,6 @@ Namespace Global.WicServicesStandIn
             {"ParticipantServices.GetPotentialDuplicateParticipantsByKey", "GetPotentialDuplicateParticipants"},
             {"ParticipantServices.GetHighRiskPartcipantsSummary", "GetHighRiskParticipantsSummary"},
             {"ParticipantServices.CreatePseudoCertification", "CreatePsuedoCertification"},
-            {"ParticipantServices.GetPregnancyByStatewicid", "GetPostpartumByStatewicid"},
             {"ParticipantServices.GetNextInterviewAgencyValue", "GetNextValue"},
             {"ParticipantServices.CheckInterviewAgencyRecordInUse", "RecordInUse"},
             {"ParticipantServices.SaveInterviewAgencyPackageData", "SaveInterviewAgencyPackage"},

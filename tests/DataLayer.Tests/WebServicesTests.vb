@@ -62,6 +62,15 @@ Public Class WebServicesTests
         Assert.Equal("RIVERSIDE FAMILY HEALTH", saved.MedicalClinicName)
     End Sub
 
+    <Fact>
+    Public Sub APostpartumComesOnlineFromThePostpartumOperation()
+        mServices.NewCentralHelper().ExecuteNonQuery("INSERT INTO POSTPARTUM (POSTPARTUMID, STATEWICID, ACTDELIVDATE, CREATEDTTM) VALUES (6801, '20006801', '2026-03-04', '2026-03-05')")
+
+        Dim postpartum = Instance.ParticipantServicesAgent().GetPostpartumByStatewicid("20006801")
+
+        Assert.Equal(#3/4/2026#, postpartum.ActualDeliveryDate)
+    End Sub
+
     ''' <summary>Y1 Clinic Information (007 frmClinics): the second clinic picked, Edit, area code 217 (and its issuance
     ''' frequency), OK; the list still shows each clinic once, so Edit on the first row opens the first clinic.</summary>
     <Fact>
