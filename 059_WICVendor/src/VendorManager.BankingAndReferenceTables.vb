@@ -658,6 +658,10 @@ Partial Public Class VendorManager
 
         Try
             _filters.Add(New Filter("CorporateParentId", OperatorType.Equal, corporateParent))
+            ' The fiscal year runs from October of the prior year to September of the named one, as yyyyMM:
+            ' for "2026" the months "202510" to "202609".
+            _filters.Add(New Filter("MonthOfRedemption", OperatorType.GreaterThanOrEqual, (CInt(fiscalYear) - 1).ToString & FiscalYearStartMonth))
+            _filters.Add(New Filter("MonthOfRedemption", OperatorType.LessThanOrEqual, fiscalYear & FiscalYearEndMonth))
 
             DBHelper.Search(Mapping.RedemptionHistoryListItemMapping.GetMappings, _redemptionHistoryListItems, _filters)
             Return _redemptionHistoryListItems

@@ -119,6 +119,16 @@ Public Class VendorListJobTests
         Assert.NotNull(available.VendorZone.FindByVendorId("000251"))
     End Sub
 
+    ''' <summary>A corporate parent's redemption history of a fiscal year holds that year's months (October to September) alone.</summary>
+    <Fact>
+    Public Sub ACorporateParentsRedemptionHistoryKeepsToTheFiscalYear()
+        mServer.NewHelper().ExecuteNonQuery("INSERT INTO V_REDEMPTION_HISTORY (VendorId, CorporateParentId, MonthOfRedemption, NumFIRedeemed, AmountOfFIRedeemed) VALUES ('000261', 92, '202511', 3, 60), ('000261', 92, '202411', 5, 90)")
+
+        Dim month = Assert.Single(New WIC.Vendor.VendorManager().GetRedemptionHistory("92", "2026").Cast(Of WIC.Vendor.RedemptionHistoryListItem)())
+
+        Assert.Equal("202511", month.MonthOfRedemption)
+    End Sub
+
     ''' <summary>VF3: a vendor's price list (as the online price survey keeps it) is read with its items' prices.</summary>
     <Fact>
     Public Sub AVendorsPriceListIsReadWithItsPrices()
