@@ -577,8 +577,8 @@ Partial Public Class VendorManager
         End Try
     End Function
 
-    Private Sub ResetCurrentPrice(ByVal vendorPrice As Decimal)
-        Dim vendorFoodPriceListItem As New VendorPrice
+    Private Sub ResetCurrentPrice(ByVal vendorPrice As VendorPrice)
+        Dim vendorFoodPriceListItem As VendorPrice = vendorPrice
 
         Try
             vendorFoodPriceListItem.CurrentPrice = 0.0
