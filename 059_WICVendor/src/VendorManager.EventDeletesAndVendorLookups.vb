@@ -601,6 +601,7 @@ Partial Public Class VendorManager
 
         Try
             filters.Add(New Filter("VendorId", vendorId))
+            If bIncludeOnlyCurPrice Then filters.Add(New Filter("CurrentPrice", "Y"))
             ' By default price rows are returned whatever their Active value. includeActive
             ' limits the result to rows with Active set to True.
             If includeActive Then filters.Add(New Filter("Active", True))
