@@ -553,7 +553,7 @@ Public Class Household
         ' Initialize Property value to default
         mHouseholdId = ""
         ' Every string starts as an empty string rather than Nothing. Verify and
-        ' RestrictSQLStringErrors call Trim and Replace on these fields directly, and a
+        ' RestrictSQLStringErrors call Trim on these fields directly, and a
         ' Nothing value would raise NullReferenceException there.
         mAddress = ""
         mState = ""
@@ -701,8 +701,8 @@ Public Class Household
         'restrict sql errors
         Try
             ' This runs before the parameters are built because it rewrites the fields in
-            ' place: over-long values are cut to the parameter sizes and apostrophes are
-            ' doubled. The object keeps the changed values after Insert returns.
+            ' place: over-long values are cut to the parameter sizes. The object keeps the
+            ' changed values after Insert returns.
             RestrictSQLStringErrors()
             Using cmd As New SqlCommand("dbo.uspInsertHousehold")
                 cmd.CommandType = CommandType.StoredProcedure
@@ -931,29 +931,6 @@ Public Class Household
         If Me.mTelephoneCommentTwo.Trim.Length > 30 Then
             mTelephoneCommentTwo = mTelephoneCommentTwo.Trim.Substring(0, 30)
         End If
-
-        ' Apostrophes are doubled only after the cuts above. For example, O'Brien becomes
-        ' O''Brien.
-        mAddress = mAddress.Replace("'", "''")
-        mState = mState.Replace("'", "''")
-        mZip = mZip.Replace("'", "''")
-        mMailAddress = mMailAddress.Replace("'", "''")
-        mMailCity = mMailCity.Replace("'", "''")
-        mMailState = mMailState.Replace("'", "''")
-        mMailZip = mMailZip.Replace("'", "''")
-        mTelephone1 = mTelephone1.Replace("'", "''")
-        mTelephoneCommentOne = mTelephoneCommentOne.Replace("'", "''")
-        mTelephone2 = mTelephone2.Replace("'", "''")
-        mTelephoneCommentTwo = mTelephoneCommentTwo.Replace("'", "''")
-        mAuthRepLastName = mAuthRepLastName.Replace("'", "''")
-        mAuthRepFirstName = mAuthRepFirstName.Replace("'", "''")
-        mAuthRepMiddleInitial = mAuthRepMiddleInitial.Replace("'", "''")
-        mAltRep1LastName = mAltRep1LastName.Replace("'", "''")
-        mAltRep1FirstName = mAltRep1FirstName.Replace("'", "''")
-        mAltRep1MiddleInitial = mAltRep1MiddleInitial.Replace("'", "''")
-        mAltRep2LastName = mAltRep2LastName.Replace("'", "''")
-        mAltRep2FirstName = mAltRep2FirstName.Replace("'", "''")
-        mAltRep2MiddleInitial = mAltRep2MiddleInitial.Replace("'", "''")
     End Sub
 
 #End Region

@@ -59,6 +59,21 @@ Public Class ParticipantListJobTests
         Assert.Equal({member.StateWicId}, WicIds(agent.SearchForDuplicates("Lopez", "Maria", dob)))
     End Sub
 
+    ''' <summary>An applicant's household written by Household.Insert (055 ParticipantManager.InsertApplicant), whose
+    ''' procedure takes the values as parameters: the apostrophes typed are stored and kept as typed.</summary>
+    <Fact>
+    Public Sub AnInsertedHouseholdKeepsTheApostrophesTyped()
+        Dim household As New Household()
+        household.Address = "5 O'Brien Street" : household.MailCity = "D'Iberville" : household.CreateUserId = "clinic1"
+        Dim helper As DRALENIA.BPDS.DataAccess.DBHelper = mServer.NewHelper()
+
+        household.Insert(helper)
+
+        Assert.Equal("5 O'Brien Street", household.Address)
+        Dim row As DataRow = mServer.NewHelper().ExecuteDataSet("SELECT ADDRESS, MAILCITY FROM HOUSEHOLD WHERE HOUSEHOLDID = '" & household.HouseholdId & "'").Tables(0).Rows(0)
+        Assert.Equal({"5 O'Brien Street", "D'Iberville"}, {CStr(row(0)), CStr(row(1))})
+    End Sub
+
     <Fact>
     Public Sub MarkedOnSiteAllMembersAreListedTheOldestOnlyPerHouseholdAndAMemberMarkedOffLeaves()
         AddMember("80000001", "80000001", "Reyes", "Lia", Today.AddMonths(-3).ToString("MM/dd/yyyy"), "I")
