@@ -74,14 +74,16 @@ Public Class HouseholdHistory : Inherits BusinessObject
     End Property
 
     ''' <summary>
-    ''' "12345" gives "12345-0000" and "123456789" gives "12345-6789". Len returns 0 for Nothing, so
-    ''' Nothing goes to the Else branch. Any length other than five is read as nine digits, so Zip
-    ''' must then hold at least nine characters or Substring throws.
+    ''' "12345" gives "12345-0000" and "123456789" gives "12345-6789". A Zip shorter than nine
+    ''' characters and not five, such as "" (no ZIP) or Nothing (Len returns 0), is given back
+    ''' as it is.
     ''' </summary>
     Public ReadOnly Property FormattedZip() As String
         Get
             If Len(mZip) = 5 Then
                 Return mZip & "-0000"
+            ElseIf Len(mZip) < 9 Then
+                Return mZip
             Else
                 Return mZip.Substring(0, 5) & "-" & mZip.Substring(5, 4)
             End If
@@ -153,12 +155,15 @@ Public Class HouseholdHistory : Inherits BusinessObject
 
     ''' <summary>
     ''' Same layout as FormattedZip, applied to MailZip. On a five-character value, Substring(0, 5)
-    ''' returns the whole value. Any other length must hold at least nine characters.
+    ''' returns the whole value. A MailZip shorter than nine characters and not five is given
+    ''' back as it is.
     ''' </summary>
     Public ReadOnly Property FormattedMailZip() As String
         Get
             If Len(mMailZip) = 5 Then
                 Return mMailZip.Substring(0, 5) & "-0000"
+            ElseIf Len(mMailZip) < 9 Then
+                Return mMailZip
             Else
                 Return mMailZip.Substring(0, 5) & "-" & mMailZip.Substring(5, 4)
             End If

@@ -131,6 +131,14 @@ Public Class ParticipantFolderJobTests
         Assert.Equal({"5 Elm Street", "7 Oak Street"}, agent.GetHouseholdHistorys("10000041", "Address").Cast(Of HouseholdHistory)().Select(Function(h) h.MailAddress).OrderBy(Function(a) a))
     End Sub
 
+    ''' <summary>A household history row without a ZIP or mailing ZIP gives them formatted as empty.</summary>
+    <Fact>
+    Public Sub AHouseholdHistoryRowWithoutAZipFormatsItEmpty()
+        Dim history As New HouseholdHistory()
+
+        Assert.Equal({"", ""}, {history.FormattedZip, history.FormattedMailZip})
+    End Sub
+
     ''' <summary>P12: the Batch Issuance box ticked on the Demographics page (062 ctlDemographics) is read back into the member
     ''' after the folder has given the page its participant with the page's loaded flag cleared (frmParticipantFolder).</summary>
     <Fact>
