@@ -16,10 +16,9 @@ Namespace WIC.Inventory
         Private mOrderPackagingQty As Long
         Private mLineItemQtyOrdered As Long
         ''' <summary>
-        ''' EstimatedCostEach is a Long, so it holds whole numbers only. A Decimal assigned here
-        ''' rounds to even, so 2.50 becomes 2 and 3.50 becomes 4.
+        ''' EstimatedCostEach is a Decimal, so it keeps the cents of the unit cost.
         ''' </summary>
-        Private mEstimatedCostEach As Long
+        Private mEstimatedCostEach As Decimal
 #End Region
 
 #Region "Public Properties"
@@ -50,11 +49,11 @@ Namespace WIC.Inventory
             End Set
         End Property
 
-        Public Property EstimatedCostEach() As Long
+        Public Property EstimatedCostEach() As Decimal
             Get
                 Return mEstimatedCostEach
             End Get
-            Set(ByVal Value As Long)
+            Set(ByVal Value As Decimal)
                 mEstimatedCostEach = Value
             End Set
         End Property

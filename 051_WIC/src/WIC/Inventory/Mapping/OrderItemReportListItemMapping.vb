@@ -53,7 +53,7 @@ Public Class OrderItemReportListItemMapping
 			.Add(New FieldMapping("EstimatedCostEach", _
 								  "EstimatedCostEach", _
 								  False, _
-								  "Int32", _
+								  "Decimal", _
 								  DataType.Integer, _
 								  0, _
 								  FieldMapping.FieldTypeEnum.RequiredField))
