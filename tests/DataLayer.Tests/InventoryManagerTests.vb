@@ -40,4 +40,12 @@ Public Class InventoryManagerTests
         Assert.Equal(2.75D, info.OrderItemReportListItems(0).EstimatedCostEach)
     End Sub
 
+    <Fact>
+    Public Sub AManufacturerKeepsATenDigitTelephoneNumber()
+        Dim manufacturer As New Manufacturer()
+        manufacturer.Telephone = 5155551234D
+
+        Assert.Equal(5155551234D, manufacturer.Telephone)
+    End Sub
+
 End Class

@@ -129,16 +129,14 @@ Public Class Manufacturer
     End Property
 
     ''' <summary>
-    ''' Stored as Decimal but exposed as Integer. The setter widens without loss. The getter's
-    ''' Convert.ToInt32 rounds a fraction to the nearest even integer, for example 2.5 to 2. It
-    ''' throws OverflowException if the field holds more than 2,147,483,647.
+    ''' Decimal on both sides, as ContactTelephone, so a ten-digit number fits.
     ''' </summary>
     Private mTelephone As Decimal
-    Public Property Telephone() As Integer
+    Public Property Telephone() As Decimal
         Get
-            Return System.Convert.ToInt32(mTelephone)
+            Return mTelephone
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As Decimal)
             mTelephone = value
         End Set
     End Property
@@ -167,7 +165,7 @@ Public Class Manufacturer
     End Property
 
     ''' <summary>
-    ''' Decimal on both sides, so unlike Telephone it accepts values beyond Integer range.
+    ''' Decimal on both sides, as Telephone, so it accepts values beyond Integer range.
     ''' </summary>
     Private mContactTelephone As Decimal
     Public Property ContactTelephone() As Decimal
