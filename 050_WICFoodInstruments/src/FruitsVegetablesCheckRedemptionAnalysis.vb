@@ -87,9 +87,9 @@ Public Class FruitsVegetablesCheckRedemptionAnalysis
                 ocmdLoadVendorState.Parameters.Add("@Flag", SqlDbType.Int).Value = 2
                 ocmdLoadVendorState.CommandType = CommandType.StoredProcedure
 
-                With oAdapterVendorCounty
+                With oAdapterVendorState
                     .SelectCommand = ocmdLoadVendorState
-                    .Fill(mDS.FruitsVegetablesCheckRedemptionAnalysisVendorCounty)
+                    .Fill(mDS.FruitsVegetablesCheckRedemptionAnalysisVendorState)
                 End With
 
                 ocmdLoadVendorCounty = New SqlCommand("uspFruitsVegetablesCheckRedemptionAnalysisVendor", DBHelper.DatabaseConnection)
@@ -98,9 +98,9 @@ Public Class FruitsVegetablesCheckRedemptionAnalysis
                 ocmdLoadVendorCounty.Parameters.Add("@Flag", SqlDbType.Int).Value = 3
                 ocmdLoadVendorCounty.CommandType = CommandType.StoredProcedure
 
-                With oAdapterVendorState
+                With oAdapterVendorCounty
                     .SelectCommand = ocmdLoadVendorCounty
-                    .Fill(mDS.FruitsVegetablesCheckRedemptionAnalysisVendorState)
+                    .Fill(mDS.FruitsVegetablesCheckRedemptionAnalysisVendorCounty)
                 End With
 
             Else
