@@ -463,8 +463,6 @@ Partial Public Class VendorManager
                 vStamp.StampNumber = vndr.StampNumber
                 DBHelper.Load(vStamp)
 
-                ' The stamp's IssueDate is overwritten with the termination record's CreateDate.
-                vStamp.IssueDate = termDisqualification.CreateDate
                 vStamp.DeActBankEffectiveDate = termDisqualification.BankTermDate
                 vStamp.ReasonDeActivated = termDisqualification.Reason
 

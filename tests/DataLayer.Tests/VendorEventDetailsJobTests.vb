@@ -65,6 +65,20 @@ Public Class VendorEventDetailsJobTests
         Assert.Equal(90, read.DaysDisqualified)
     End Sub
 
+    ''' <summary>VF2 Disqualification > OK for a vendor holding a stamp (frmDisqualification): the stamp keeps the date it was issued.</summary>
+    <Fact>
+    Public Sub ADisqualificationKeepsTheStampsIssueDate()
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("INSERT INTO VENDOR (VENDORID, TRADENAME, CURRENTSTATUS, STAMPNUMBER) VALUES ('797', 'Ash Market', '3', '0797')")
+        central.ExecuteNonQuery("INSERT INTO VENDORSTAMP (STAMPNUMBER, VENDORID, ISSUEDDATE) VALUES ('0797', '797', '2024-03-01')")
+        central.ExecuteNonQuery("INSERT INTO EVENT (EVENTID, VENDORID, STARTDATE, TYPE) VALUES (7971, '797', '2026-12-01', 1)")
+        Dim request As String = String.Empty
+        Call New Translator().toXML(New TermDisqualification With {.TerminationDate = #12/15/2026#, .BankTermDate = #12/16/2026#, .Reason = "1", .VendorId = "797"}, request)
+        ServiceInstance.VendorServices().SaveTermDisqualificationFollowup(Date.Today, 7971, True, request, True)
+
+        Assert.Equal(#3/1/2024#, CDate(mServices.NewCentralHelper().ExecuteScalar("SELECT ISSUEDDATE FROM VENDORSTAMP WHERE STAMPNUMBER = '0797'")))
+    End Sub
+
     ''' <summary>VF2 Collection under a Claim (frmCollection): the window opens with its summary and entry fields, OK saves
     ''' the check under the follow-up's id, and Details shows it.</summary>
     <Fact>
