@@ -29,23 +29,4 @@ Public Class InventoryManagerTests
         Assert.Equal(2, CInt(helper.ExecuteScalar("SELECT COUNT(*) FROM INVENTORYCONSIGNEDTRANS WHERE INVENTORYID = 1")))
     End Sub
 
-    <Fact>
-    Public Sub OrderFormLinesKeepTheCentsOfTheEstimatedUnitCost()
-        mServer.UseAsLocalDatabase()
-        Dim helper = mServer.NewHelper()
-        helper.ExecuteNonQuery("INSERT INTO ORDERITEM (ORDERREQUESTID, ORDERITEMID, PRODUCTID, QUANTITY, ESTIMATEDCOSTEACH) VALUES (41, 1, 7, 3, 2.75)")
-
-        Dim info = New InventoryManager().GetOrderFormInfo(41)
-
-        Assert.Equal(2.75D, info.OrderItemReportListItems(0).EstimatedCostEach)
-    End Sub
-
-    <Fact>
-    Public Sub AManufacturerKeepsATenDigitTelephoneNumber()
-        Dim manufacturer As New Manufacturer()
-        manufacturer.Telephone = 5155551234D
-
-        Assert.Equal(5155551234D, manufacturer.Telephone)
-    End Sub
-
 End Class

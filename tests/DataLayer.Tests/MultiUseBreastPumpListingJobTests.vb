@@ -28,12 +28,12 @@ Public Class MultiUseBreastPumpListingJobTests
         Dim helper = mServer.NewHelper()
         helper.ExecuteNonQuery("INSERT INTO ORDERREQUEST (ORDERREQUESTID, EXTERNALVENDORID, ORDERDATE, STATUS) VALUES (5301, 1, '2026-12-16', '1')")
         helper.ExecuteNonQuery("INSERT INTO ORDERPACKAGING (PRODUCTID, PACKAGING, PACKAGEQUANTITY, ESTIMATEDPRICE) VALUES (901, 'CA', 1, 150), (902, 'CA', 5, 40)")
-        helper.ExecuteNonQuery("INSERT INTO ORDERITEM (ORDERREQUESTID, ORDERITEMID, PRODUCTID, PACKAGING, QUANTITY, ESTIMATEDCOSTEACH, ESTIMATEDCOST, STATUS) VALUES (5301, 1, 901, 'CA', 2, 150, 300, '1'), (5301, 2, 902, 'CA', 3, 40, 120, '1')")
+        helper.ExecuteNonQuery("INSERT INTO ORDERITEM (ORDERREQUESTID, ORDERITEMID, PRODUCTID, PACKAGING, QUANTITY, ESTIMATEDCOSTEACH, ESTIMATEDCOST, STATUS) VALUES (5301, 1, 901, 'CA', 2, 150, 300, '1'), (5301, 2, 902, 'CA', 3, 39.95, 119.85, '1')")
 
         Dim lines = New WIC.Inventory.InventoryManager().GetOrderFormInfo(5301).OrderItemReportListItems
 
         Dim listed = lines.Cast(Of WIC.Inventory.OrderItemReportListItem)().Select(Function(l) l.BrandType & " " & l.LineItemQtyOrdered & "x" & l.OrderPackagingQty & " @" & l.EstimatedCostEach).OrderBy(Function(x) x).ToArray()
-        Assert.Equal({"Collection Kit 3x5 @40", "Double Pump 2x1 @150"}, listed)
+        Assert.Equal({"Collection Kit 3x5 @39.95", "Double Pump 2x1 @150.00"}, listed)
     End Sub
 
     ''' <summary>Pending receipts list the multi-user pumps of an order not yet all received; an order received in full is not listed.</summary>
