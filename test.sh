@@ -39,18 +39,24 @@ work=$(mktemp -d)
 trap 'rm -rf "$work"' EXIT
 classes=$(csharp -r:bin/xunit.core.dll -e 'foreach (var t in System.Reflection.Assembly.LoadFrom("bin/DataLayer.Tests.dll").GetTypes()) if (!t.IsAbstract && t.GetMethods().Any(m => m.GetCustomAttributes(true).Any(a => a is Xunit.FactAttribute))) print(t.FullName);' | sort)
 [ -n "$classes" ] || { echo "no test classes in bin/DataLayer.Tests.dll"; exit 1; }
-for k in $(seq 0 $((shards - 1))); do
-    mkdir -p "$work/$k/tmp"
-    cp -r bin db Reports Templates config resources "$work/$k/"
+# Runs shard $1 of the classes in a fresh copy of the run folders.
+shard() {
+    rm -rf "${work:?}/$1"; mkdir -p "$work/$1/tmp"
+    cp -r bin db Reports Templates config resources "$work/$1/"
     args=(); i=0
     for c in $classes; do
-        [ $((i % shards)) -ne "$k" ] || args+=(-class "$c")
+        [ $((i % shards)) -ne "$1" ] || args+=(-class "$c")
         i=$((i + 1))
     done
-    (cd "$work/$k" && TMPDIR="$work/$k/tmp" xvfb-run -a -n $((100 + 10 * k)) mono "$runner" bin/DataLayer.Tests.dll -noshadow "${args[@]}" > "$work/$k.log" 2>&1 || true) &
+    (cd "$work/$1" && TMPDIR="$work/$1/tmp" xvfb-run -a -n $((100 + 10 * $1)) mono "$runner" bin/DataLayer.Tests.dll -noshadow "${args[@]}" > "$work/$1.log" 2>&1 || true)
+}
+for k in $(seq 0 $((shards - 1))); do
+    shard "$k" &
 done
 wait
 for k in $(seq 0 $((shards - 1))); do
+    # Mono now and then aborts while it unloads the runner's test domain, before the summary: such a run goes once more.
+    grep -qE "Total: [0-9]+" "$work/$k.log" || { cat "$work/$k.log"; shard "$k"; }
     count "$(cat "$work/$k.log")" "DataLayer.Tests (shard $k)"
 done
 
@@ -58,6 +64,7 @@ for dll in bin/*.Tests.dll; do
     [ "$dll" != bin/DataLayer.Tests.dll ] || continue
     log=$(mktemp)
     xvfb-run -a mono "$runner" "$dll" -noshadow > "$log" 2>&1 || true
+    grep -qE "Total: [0-9]+" "$log" || { cat "$log"; xvfb-run -a mono "$runner" "$dll" -noshadow > "$log" 2>&1 || true; }
     out=$(cat "$log"); rm -f "$log"
     count "$out" "$dll"
 done
