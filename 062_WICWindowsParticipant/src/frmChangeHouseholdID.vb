@@ -14,9 +14,9 @@ Public Class frmChangeHouseholdID
     Private mHouseholdIdChanged As Boolean = False
     ''' <summary>
     ''' Holds the text "True" or "False" written by CStr, and the CreatedNewHousehold property
-    ''' converts it back with CBool.
+    ''' converts it back with CBool. It reads "False" until a find or create sets it.
     ''' </summary>
-    Private mCreatedNewHousehold As String
+    Private mCreatedNewHousehold As String = CStr(False)
     ''' <summary>
     ''' The designer's InitializeComponent also reads this constant for the form title.
     ''' </summary>

@@ -122,6 +122,18 @@ Public Class ChangeHouseholdIdJobTests
         End Using
     End Sub
 
+    ''' <summary>Closed without a find or create, the window has created no new household (reading it failed on
+    ''' 'Conversion from string "" to type 'Boolean' is not valid').</summary>
+    <Fact>
+    Public Sub ClosedWithoutAFindOrCreateTheWindowCreatedNoNewHousehold()
+        Using window As New WIC.Windows.Participant.frmChangeHouseholdID()
+            window.Household = New WIC.Participant.Household With {.HouseholdId = "10000003", .Address = "40 OAK AVENUE"}
+            window.Show()
+            CType(window.Controls.Find("btnClose", True).Single(), System.Windows.Forms.Button).PerformClick()
+            Assert.False(window.CreatedNewHousehold)
+        End Using
+    End Sub
+
     ''' <summary>Select Existing Household lists the two households at her address; the second (the only one with an
     ''' authorized representative) made the current row, her reason picked and OK move her there.</summary>
     <Fact>
