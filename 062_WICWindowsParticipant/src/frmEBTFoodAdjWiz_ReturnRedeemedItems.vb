@@ -81,12 +81,12 @@ Public Class frmEBTFoodAdjWiz_ReturnRedeemedItems
             Exit Sub
         End If
 
-        ' Each count is written only when above zero, so a zero entry leaves whatever value the
-        ' field already held.
-        If nudReturned.Value > 0 Then
+        ' Each count is written when above zero, or when a count was written before, so a count
+        ' changed to zero after Back replaces it; an item never given a count keeps its -1.
+        If nudReturned.Value > 0 OrElse ServiceSiteRedemptions(ItemIndex).FoodInstrumentItemRedeemedId > 0 Then
             ServiceSiteRedemptions(ItemIndex).FoodInstrumentItemRedeemedId = nudReturned.Value
         End If
-        If nudOpened.Value > 0 Then
+        If nudOpened.Value > 0 OrElse ServiceSiteRedemptions(ItemIndex).FoodInstrumentItemRedeemed_AggregatedId > 0 Then
             ServiceSiteRedemptions(ItemIndex).FoodInstrumentItemRedeemed_AggregatedId = nudOpened.Value
         End If
 

@@ -47,4 +47,27 @@ Public Class EBTFoodAdjustmentJobTests
         End Using
     End Sub
 
+    ''' <summary>Return Redeemed Items: a returned count entered, stepped back over and changed to zero is kept as zero (it
+    ''' kept the 2 first entered).</summary>
+    <Fact>
+    Public Sub AReturnedCountChangedToZeroAfterBackIsKeptAsZero()
+        Dim items As New WIC.FoodInstruments.ServiceSiteRedemptionItems()
+        For Each food In {"Milk", "Cereal"}
+            items.Add(New WIC.FoodInstruments.ServiceSiteRedemptionItem With {.FoodItemDescription = food, .Quantity = 2})
+        Next
+        Using wizard As New WIC.Windows.Participant.frmEBTFoodAdjWiz_ReturnRedeemedItems(items)
+            wizard.Show()
+            Dim returned = CType(wizard.Controls.Find("nudReturned", True).Single(), System.Windows.Forms.NumericUpDown)
+            Dim opened = CType(wizard.Controls.Find("nudOpened", True).Single(), System.Windows.Forms.NumericUpDown)
+            Dim nextButton = CType(wizard.Controls.Find("btnNextFinish", True).Single(), System.Windows.Forms.Button)
+            returned.Value = 2
+            nextButton.PerformClick()
+            CType(wizard.Controls.Find("btnBack", True).Single(), System.Windows.Forms.Button).PerformClick()
+            returned.Value = 0
+            opened.Value = 2
+            nextButton.PerformClick()
+        End Using
+        Assert.Equal("0 returned, 2 opened", items(0).FoodInstrumentItemRedeemedId & " returned, " & items(0).FoodInstrumentItemRedeemed_AggregatedId & " opened")
+    End Sub
+
 End Class
