@@ -34,7 +34,7 @@ Partial Public Class frmGrowthGrid
             temp = aChart.PlotSeriesCollection.Find(PlotSeries.PlotSeriesTypeEnum.pst5thPercentile).FindPlotPointUsingX(pp.CoordinateX)
             If temp IsNot Nothing Then
                 If temp.CoordinateY > pp.CoordinateY Then
-                    pp.Percentile = 1
+                    percentile = 1
                 Else
                     temp = aChart.PlotSeriesCollection.Find(PlotSeries.PlotSeriesTypeEnum.pst95thPercentile).FindPlotPointUsingX(pp.CoordinateX)
                     If temp IsNot Nothing Then
