@@ -36,6 +36,8 @@ Public Class WaitingListActivationNoticeReportDefinition
 
         Me.Name = "WaitingList Activation List"
 
+        Me.ReportPath = WaitingListActivationNoticeReportDefinition.ReportName
+
         ' The caller's parameter array is assigned as given.
         Me.Parameters = reportParameters
 

@@ -59,4 +59,20 @@ Public Class ClinicProgramReportTests
         File.Delete(output)
     End Sub
 
+    ''' <summary>The waiting list activation list (062 WaitingListActivationNoticeReportDefinition) through the layout its definition
+    ''' names: each applicant's WIC id is in the report.</summary>
+    <Fact>
+    Public Sub TheWaitingListActivationListHoldsEachApplicant()
+        Dim items As New WIC.Participant.WaitingListActivationListItems()
+        items.Add(New WIC.Participant.WaitingListActivationListItem() With {.StateWicId = "20000091"})
+        Dim definition As New WIC.Windows.Participant.WaitingListActivationNoticeReportDefinition(items, New IReportParameter() {}, False)
+        definition.ReportPath = Shipped(definition.ReportPath.Substring(definition.ReportPath.LastIndexOf("\"c) + 1))
+        Dim output As String = Path.Combine(Path.GetTempPath(), "wic-waitinglist-" & Guid.NewGuid().ToString("N") & ".pdf")
+
+        Call New ReportEngine().CreateReport(definition, New PDFOutputSettings(output))
+
+        Assert.Contains("20000091", File.ReadAllText(output))
+        File.Delete(output)
+    End Sub
+
 End Class
