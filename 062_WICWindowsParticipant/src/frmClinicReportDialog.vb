@@ -112,13 +112,15 @@ Public Class frmClinicReportDialog
             ' set to OK, which leaves the dialog open.
             Verify()
 
-            ' Only these two report types produce output here. Any other ReportType reaches the OK
-            ' result without generating anything.
+            ' Only these two report types produce output here. Any other ReportType leaves the
+            ' dialog open without the OK result, as no report is generated for it.
             If (mReportType = CentralAdminReportTypeEnum.HowClientsHeardAboutWICReport) Then
                 GenerateHowHeardReport()
             Else
                 If (mReportType = CentralAdminReportTypeEnum.IneligibilitySummaryReport) Then
                     GenerateIneligibilityReport()
+                Else
+                    Exit Sub
                 End If
             End If
 

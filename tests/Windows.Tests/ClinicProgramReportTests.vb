@@ -75,4 +75,15 @@ Public Class ClinicProgramReportTests
         File.Delete(output)
     End Sub
 
+    ''' <summary>The clinic report dialog (062 frmClinicReportDialog) for Referrals from WIC to Outside Agencies, a report it builds
+    ''' nothing for: OK does not close it as if the report were made.</summary>
+    <Fact>
+    Public Sub TheClinicReportDialogDoesNotCloseAsDoneForAReportItBuildsNothingFor()
+        Using dialog As New WIC.Windows.Participant.frmClinicReportDialog() With {.ReportType = WIC.Participant.CentralAdminReportTypeEnum.ReferralByOutsideAgencyReport}
+            GetType(WIC.Windows.Participant.frmClinicReportDialog).GetMethod("btnOK_Click", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).Invoke(dialog, {dialog, EventArgs.Empty})
+
+            Assert.NotEqual(System.Windows.Forms.DialogResult.OK, dialog.DialogResult)
+        End Using
+    End Sub
+
 End Class
