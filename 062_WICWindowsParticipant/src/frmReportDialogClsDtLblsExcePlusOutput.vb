@@ -50,12 +50,12 @@ Partial Public Class frmReportDialogClsDtLblsExcePlusOutput
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks>This property is used to set or access the Report Name</remarks>
-    Public Property ReportName() As Date
+    Public Property ReportName() As String
         Get
-            Return CType(mReportName, Date)
+            Return mReportName
         End Get
-        Set(ByVal Value As Date)
-            mReportName = CType(Value, String)
+        Set(ByVal Value As String)
+            mReportName = Value
         End Set
     End Property
 

@@ -274,4 +274,16 @@ Public Class ParticipantReportJobTests
             .Where(Function(r) r("RiskFactor") <> "0" OrElse r("LocalClinicID") = "ZZ").Select(Function(r) r("RiskFactor") & ":" & r("PregCount") & ":" & r("ReportTotal")))
     End Sub
 
+    ''' <summary>The report dialog with class dates, labels and Excel output (062 frmReportDialogClsDtLblsExcePlusOutput): the
+    ''' report name its caller gives is the dialog's title.</summary>
+    <Fact>
+    Public Sub TheClassDatesAndLabelsDialogIsTitledWithTheReportNameItIsGiven()
+        Using dialog As New WIC.Windows.Participant.frmReportDialogClsDtLblsExcePlusOutput()
+            dialog.ReportName = "Class Attendance Labels"
+            dialog.Show()
+
+            Assert.Equal("Class Attendance Labels", dialog.Text)
+        End Using
+    End Sub
+
 End Class
