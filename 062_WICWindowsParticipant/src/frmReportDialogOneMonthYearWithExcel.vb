@@ -286,6 +286,8 @@ Partial Public Class frmReportDialogOneMonthYearWithExcel
 
 
         Try
+            mInfantFormulaIssuedByAge = WIC.ServiceAgents.Instance.ParticipantServicesAgent().LoadInfantFormulaIssuedByAge(AgencyID, ClinicID, ParticipationDate, rby)
+
             ' ReDim with an upper bound of 3 gives four slots, indexes 0 to 3, one for each named
             ' parameter below.
             ReDim rReportParameters(3)
@@ -365,6 +367,7 @@ Partial Public Class frmReportDialogOneMonthYearWithExcel
                 Dim ds As New WIC.CaseloadMgmt.dsInfantFormulaIssuedByAge2()
                 Dim row As WIC.CaseloadMgmt.dsInfantFormulaIssuedByAge2.InfantFormulaIssuedExcelRow
                 row = ds.InfantFormulaIssuedExcel.NewInfantFormulaIssuedExcelRow()
+                dtExcel = New WIC.CaseloadMgmt.InfantFormulaIssuedByAge(mInfantFormulaIssuedByAge).GetInfantFormulaIssuedExcelDataset(mInfantFormulaIssuedByAge, ds.InfantFormulaIssuedExcel, row)
 
                 lExcelData.Tables.Add(dtExcel)
 
