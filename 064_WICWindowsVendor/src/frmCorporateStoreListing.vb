@@ -84,7 +84,7 @@ Public Class frmCorporateStoreListing
                     lobjAllCorporateStores = lobjCorporateStores
                 End If
                 'if corporate store redemption history year is out of range
-                If lobjAllCorporateStores.Count = 0 Then
+                If lobjCorporateStores.Count = 0 Then
                     ' Shows the message and returns normally without producing a report.
                     MsgBox(lobjResourceManager.GetString(10204D), MsgBoxStyle.Exclamation, Me.Text)
                     Exit Sub

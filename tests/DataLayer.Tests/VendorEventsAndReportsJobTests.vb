@@ -431,6 +431,31 @@ Public Class VendorEventsAndReportsJobTests
         Assert.Contains(routine.Cast(Of RoutineMonitoringReportListItem)(), Function(v) v.VendorId = "103" AndAlso v.PhysicalAddress1 = "3 State Street")
     End Sub
 
+    ''' <summary>VendorList > Vendor Reports > Corporate Store Listing, the parent's stores with Include Redemption History
+    ''' ticked for a fiscal year in which none redeemed (064 frmCorporateStoreListing): the out-of-range message shows and no
+    ''' report of every store is made.</summary>
+    <Fact>
+    Public Sub ACorporateStoreListingOfAYearWithNoRedemptionsShowsTheOutOfRangeMessage()
+        Dim told As New List(Of String)
+        Using form As New WIC.Windows.Vendor.frmCorporateStoreListing(), user As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler user.Tick, Sub()
+                                      For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToArray()
+                                          told.Add(If(box.GetType().Name.Contains("MessageBox"), CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)), box.Text))
+                                          box.Close()
+                                      Next
+                                  End Sub
+            user.Start()
+            form.Show()
+            CType(form.Controls.Find("cboCorporateParents", True).Single(), System.Windows.Forms.ComboBox).SelectedIndex = 1
+            CType(form.Controls.Find("lstStoresOwnedByTheCorporateParents", True).Single(), System.Windows.Forms.ListBox).SelectedIndex = 0
+            CType(form.Controls.Find("chkIncludeRedemptionHistory", True).Single(), System.Windows.Forms.CheckBox).Checked = True
+            CType(form.Controls.Find("nudYear", True).Single(), System.Windows.Forms.NumericUpDown).Value = 2000
+            form.GetType().GetMethod("btnOK_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form, {Nothing, EventArgs.Empty})
+        End Using
+
+        Assert.Equal({"No data was found for the selected date range."}, told)
+    End Sub
+
     ''' <summary>VendorList > Vendor Reports > Vendor Training History and Vendors with Pending Price Lists: a training a vendor
     ''' attended and a price list, each dated in the From and To dates (To included), are read with the vendor's name.</summary>
     <Fact>
