@@ -308,6 +308,71 @@ Public Class VendorFolderJobTests
         Assert.Equal(1L, CLng(audits))
     End Sub
 
+    ''' <summary>VF3: a new Inventory Audit - First Visit whose Initial Inventory is saved with an item, then cancelled and
+    ''' answered No to saving (064 frmInvAud), leaves neither the audit nor its event.</summary>
+    <Fact>
+    Public Sub AnInventoryAuditCancelledWithoutSavingLeavesNoAudit()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("UPDATE FOODDISTRIBUTIONITEM SET INCLUDEININVENTORYAUDIT = 'Y' WHERE DISTRIBUTIONITEMID IN (201, 202)")
+        Dim audits As String = "SELECT COUNT(*) FROM InvAudit a JOIN EVENT e ON e.EVENTID = a.EventID WHERE e.VENDORID = '101' AND e.TYPE = 53"
+        Dim before As Long = CLng(central.ExecuteScalar(audits))
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        Dim opened As Boolean = False, saved As Boolean = False, cancelled As Boolean = False, answered As Boolean = False
+        Using host As New DRALENIA.BPDS.Windows.Forms.Form, events As New VendorFolder.ctlEvents With {.VendorInfo = info},
+              user As New System.Windows.Forms.Timer With {.Interval = 300}
+            host.Controls.Add(events)
+            host.Show()
+            events.Initialize()
+            ' The user enters one item in Initial Inventory and saves it, then cancels the audit and answers No.
+            AddHandler user.Tick, Sub()
+                                      Dim forms = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible).ToList()
+                                      For Each window In forms
+                                          Dim click = Sub(name As String) window.BeginInvoke(New Action(AddressOf CType(window.Controls.Find(name, True).Single(), System.Windows.Forms.Button).PerformClick))
+                                          Select Case window.GetType().Name
+                                              Case "frmEvents"
+                                                  CType(window.Controls.Find("LvwVendorEvents", True).Single(), System.Windows.Forms.ListView).Items.Cast(Of System.Windows.Forms.ListViewItem)().Single(Function(i) i.Text = "Inventory Audit - First Visit").Selected = True
+                                                  click("btnOK")
+                                              Case "frmInvAud"
+                                                  If Not opened Then
+                                                      opened = True
+                                                      click("btnEnter1stList")
+                                                  ElseIf saved AndAlso Not cancelled AndAlso Not forms.Any(Function(f) f.GetType().Name = "frmInvAud_Entry" OrElse f.GetType().Name.Contains("MessageBox")) Then
+                                                      cancelled = True
+                                                      click("btnCancel")
+                                                  End If
+                                              Case "frmInvAud_Entry"
+                                                  If Not saved Then
+                                                      saved = True
+                                                      Dim staff = CType(window.Controls.Find("cboVisitingStaffMember", True).Single(), System.Windows.Forms.ComboBox)
+                                                      staff.SelectedItem = staff.Items.Cast(Of WIC.Security.UserProfile)().First(Function(p) p.UserId <> "")
+                                                      Dim grid = CType(window.Controls.Find("dgv", True).Single(), System.Windows.Forms.DataGridView)
+                                                      grid.CurrentCell = grid.Rows(0).Cells("Food_Name")
+                                                      grid.BeginEdit(True)
+                                                      CType(grid.EditingControl, System.Windows.Forms.ComboBox).SelectedIndex = 0
+                                                      grid.NotifyCurrentCellDirty(True)
+                                                      grid.EndEdit()
+                                                      Dim row = grid.Rows(0)
+                                                      row.Cells("Price").Value = 2.5D : row.Cells("Shelf").Value = 3 : row.Cells("Storage").Value = 1
+                                                      click("btnSave")
+                                                  End If
+                                              Case Else
+                                                  If window.GetType().Name.Contains("MessageBox") Then
+                                                      Dim no = window.Controls.OfType(Of System.Windows.Forms.Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "No")
+                                                      answered = answered OrElse no IsNot Nothing
+                                                      If no IsNot Nothing Then no.PerformClick() Else window.Close()
+                                                  End If
+                                          End Select
+                                      Next
+                                  End Sub
+            user.Start()
+            events.AddEvent()
+        End Using
+        Assert.True(answered)
+        Assert.Equal(before, CLng(central.ExecuteScalar(audits)))
+    End Sub
+
     ''' <summary>VF3: an inventory audit's invoice item whose comments are cleared and applied with Next Item (064
     ''' frmInvAud_Invoices) is saved with no comments.</summary>
     <Fact>

@@ -1025,7 +1025,6 @@ Public Class frmInvAud
                             Exit Sub
                         Else
                             e.Cancel = False
-                            Exit Sub
                         End If
                     Else
                         btnSave.PerformClick()
