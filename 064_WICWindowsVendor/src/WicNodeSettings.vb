@@ -148,13 +148,14 @@ Public Class WicNodeSettings
         Return False
     End Function
     ''' <summary>
-    ''' Walks all descendants. A child whose settings are Nothing is skipped.
+    ''' Walks all descendants, checking each child's type before its own descendants. A child
+    ''' whose settings are Nothing is skipped.
     ''' </summary>
     Public Function HasChildWithTypeId(ByVal TypeId As Integer) As Boolean
         If mNode IsNot Nothing Then
             For Each cn As WicTreeNode In mNode.Nodes
                 Dim settings As WicNodeSettings = cn.NodeSettings
-                If Not settings Is Nothing AndAlso settings.HasChildWithTypeId(TypeId) Then
+                If Not settings Is Nothing AndAlso (cn.NodeInfo.TypeId = TypeId OrElse settings.HasChildWithTypeId(TypeId)) Then
                     Return True
                 End If
             Next

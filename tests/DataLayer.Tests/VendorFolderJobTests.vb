@@ -594,6 +594,19 @@ Public Class VendorFolderJobTests
         Assert.Equal({"1", "2", "0"}, upcs.Cast(Of WIC.FoodInstruments.UPC)().Select(Function(u) u.UpcCd))
     End Sub
 
+    ''' <summary>The event log's node settings (064 WicNodeSettings) find a follow-up of a locking type, here an appointment,
+    ''' two levels below an event.</summary>
+    <Fact>
+    Public Sub AnAppointmentBelowAnEventLocksIt()
+        Dim sanction As New WIC.Windows.Vendor.WicTreeNode("Sanction", False), visit As New WIC.Windows.Vendor.WicTreeNode("Visit", False)
+        Dim appointment As New WIC.Windows.Vendor.WicTreeNode("Appointment", False)
+        appointment.NodeInfo.TypeId = FollowupActivitiesTypeEnum.Appointment
+        sanction.Nodes.Add(visit)
+        visit.Nodes.Add(appointment)
+
+        Assert.True(sanction.NodeSettings.HasLockingType(New Integer() {FollowupActivitiesTypeEnum.Appointment}))
+    End Sub
+
     ''' <summary>The Compliance Buy Meeting letter (LetterMailMergeGenerator) to a vendor's two store contacts shows each of them
     ''' the amount of the buy's checks.</summary>
     <Fact>
