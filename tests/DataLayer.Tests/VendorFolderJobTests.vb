@@ -594,6 +594,20 @@ Public Class VendorFolderJobTests
         Assert.Equal({"1", "2", "0"}, upcs.Cast(Of WIC.FoodInstruments.UPC)().Select(Function(u) u.UpcCd))
     End Sub
 
+    ''' <summary>The contract approval page (064 ctlContractApproval) of a vendor with a fiscal year, in the wizard's Add
+    ''' mode, starts the contract today.</summary>
+    <Fact>
+    Public Sub AContractApprovalAddedForAVendorWithAFiscalYearStartsToday()
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        info.Vendor.FiscalYearStartDate = New Date(Today.Year, 1, 1) : info.Vendor.FiscalYearEndDate = New Date(Today.Year, 12, 31)
+        Using approval As New WIC.Windows.Vendor.ctlContractApproval With {.WizardMode = WIC.Windows.Common.FormModeTypeEnum.Add}
+            GetType(WIC.Windows.Vendor.AppWizUserControlBase).GetField("mVendorInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(approval, info)
+            GetType(WIC.Windows.Vendor.ctlContractApproval).GetMethod("OnSetControlValues", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(approval, Nothing)
+
+            Assert.Equal(Today, CDate(CType(approval.Controls.Find("uccStartDate", True).Single(), Infragistics.Win.UltraWinSchedule.UltraCalendarCombo).Value))
+        End Using
+    End Sub
+
     ''' <summary>The event log's node settings (064 WicNodeSettings) find a follow-up of a locking type, here an appointment,
     ''' two levels below an event.</summary>
     <Fact>

@@ -97,7 +97,7 @@ Namespace Global.WIC.Windows.Vendor
         ''' </summary>
         ''' <remarks></remarks>
         Protected Overrides Sub OnSetControlValues()
-            Dim formMode As FormModeTypeEnum
+            Dim formMode As FormModeTypeEnum = mWizardMode
 
             ' -- set years based on current month
             With nudFiscalYear
