@@ -7,10 +7,11 @@ Public Class ApplicationDenialLetterFieldDefinition
     #Region "Constructors..."
 
     ''' <summary>
-    ''' No MyBase call is written, so VB runs the parameterless base constructor first, and the
-    ''' common fields are already mapped before these five are added.
+    ''' The base constructor takes the data to merge and maps the common fields before these five
+    ''' are added.
     ''' </summary>
     Public Sub New(ByVal Data As DRALENIA.BPDS.BusinessObjectCollection)
+        MyBase.New(Data)
 
         Me.FieldMappings.Add(New MailMergeFieldMapping("DenialReason1", "DenialReason1"))
         Me.FieldMappings.Add(New MailMergeFieldMapping("DenialReason2", "DenialReason2"))
