@@ -11,10 +11,11 @@ Public Class CheckStateDenialLetterFieldDefinition
     #Region "Constructors"
 
     ''' <summary>
-    ''' No MyBase call is written, so the parameterless base constructor has already added the
-    ''' common fields. A template that refers to a sixth slot in any run has no mapping here.
+    ''' The base constructor takes the data to merge and adds the common fields first. A template
+    ''' that refers to a sixth slot in any run has no mapping here.
     ''' </summary>
     Public Sub New(ByVal Data As DRALENIA.BPDS.BusinessObjectCollection)
+        MyBase.New(Data)
 
         Me.FieldMappings.Add(New MailMergeFieldMapping("DenialReason1", "DenialReason1"))
         Me.FieldMappings.Add(New MailMergeFieldMapping("DenialReason2", "DenialReason2"))
