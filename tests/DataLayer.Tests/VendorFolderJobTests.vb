@@ -308,6 +308,71 @@ Public Class VendorFolderJobTests
         Assert.Equal(1L, CLng(audits))
     End Sub
 
+    ''' <summary>VF3: a new Inventory Audit - First Visit whose Initial Inventory is saved with an item, then cancelled and
+    ''' answered No to saving (064 frmInvAud), leaves neither the audit nor its event.</summary>
+    <Fact>
+    Public Sub AnInventoryAuditCancelledWithoutSavingLeavesNoAudit()
+        WIC.Shared.Security.ApplicationManager.LoginAutomatically("clinic1", "Clinic123!")
+        Call New WIC.Shared.Security.ApplicationManager().GetUserPermissions("000", "000")
+        Dim central = mServices.NewCentralHelper()
+        central.ExecuteNonQuery("UPDATE FOODDISTRIBUTIONITEM SET INCLUDEININVENTORYAUDIT = 'Y' WHERE DISTRIBUTIONITEMID IN (201, 202)")
+        Dim audits As String = "SELECT COUNT(*) FROM InvAudit a JOIN EVENT e ON e.EVENTID = a.EventID WHERE e.VENDORID = '101' AND e.TYPE = 53"
+        Dim before As Long = CLng(central.ExecuteScalar(audits))
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        Dim opened As Boolean = False, saved As Boolean = False, cancelled As Boolean = False, answered As Boolean = False
+        Using host As New DRALENIA.BPDS.Windows.Forms.Form, events As New VendorFolder.ctlEvents With {.VendorInfo = info},
+              user As New System.Windows.Forms.Timer With {.Interval = 300}
+            host.Controls.Add(events)
+            host.Show()
+            events.Initialize()
+            ' The user enters one item in Initial Inventory and saves it, then cancels the audit and answers No.
+            AddHandler user.Tick, Sub()
+                                      Dim forms = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible).ToList()
+                                      For Each window In forms
+                                          Dim click = Sub(name As String) window.BeginInvoke(New Action(AddressOf CType(window.Controls.Find(name, True).Single(), System.Windows.Forms.Button).PerformClick))
+                                          Select Case window.GetType().Name
+                                              Case "frmEvents"
+                                                  CType(window.Controls.Find("LvwVendorEvents", True).Single(), System.Windows.Forms.ListView).Items.Cast(Of System.Windows.Forms.ListViewItem)().Single(Function(i) i.Text = "Inventory Audit - First Visit").Selected = True
+                                                  click("btnOK")
+                                              Case "frmInvAud"
+                                                  If Not opened Then
+                                                      opened = True
+                                                      click("btnEnter1stList")
+                                                  ElseIf saved AndAlso Not cancelled AndAlso Not forms.Any(Function(f) f.GetType().Name = "frmInvAud_Entry" OrElse f.GetType().Name.Contains("MessageBox")) Then
+                                                      cancelled = True
+                                                      click("btnCancel")
+                                                  End If
+                                              Case "frmInvAud_Entry"
+                                                  If Not saved Then
+                                                      saved = True
+                                                      Dim staff = CType(window.Controls.Find("cboVisitingStaffMember", True).Single(), System.Windows.Forms.ComboBox)
+                                                      staff.SelectedItem = staff.Items.Cast(Of WIC.Security.UserProfile)().First(Function(p) p.UserId <> "")
+                                                      Dim grid = CType(window.Controls.Find("dgv", True).Single(), System.Windows.Forms.DataGridView)
+                                                      grid.CurrentCell = grid.Rows(0).Cells("Food_Name")
+                                                      grid.BeginEdit(True)
+                                                      CType(grid.EditingControl, System.Windows.Forms.ComboBox).SelectedIndex = 0
+                                                      grid.NotifyCurrentCellDirty(True)
+                                                      grid.EndEdit()
+                                                      Dim row = grid.Rows(0)
+                                                      row.Cells("Price").Value = 2.5D : row.Cells("Shelf").Value = 3 : row.Cells("Storage").Value = 1
+                                                      click("btnSave")
+                                                  End If
+                                              Case Else
+                                                  If window.GetType().Name.Contains("MessageBox") Then
+                                                      Dim no = window.Controls.OfType(Of System.Windows.Forms.Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "No")
+                                                      answered = answered OrElse no IsNot Nothing
+                                                      If no IsNot Nothing Then no.PerformClick() Else window.Close()
+                                                  End If
+                                          End Select
+                                      Next
+                                  End Sub
+            user.Start()
+            events.AddEvent()
+        End Using
+        Assert.True(answered)
+        Assert.Equal(before, CLng(central.ExecuteScalar(audits)))
+    End Sub
+
     ''' <summary>VF3: an inventory audit's invoice item whose comments are cleared and applied with Next Item (064
     ''' frmInvAud_Invoices) is saved with no comments.</summary>
     <Fact>
@@ -527,6 +592,33 @@ Public Class VendorFolderJobTests
         Next
         upcs.Sort(New WIC.Windows.Vendor.ClassSorter("UpcDescription", WIC.Windows.Vendor.SortByType.Property, WIC.Windows.Vendor.cSortDirection.Ascending))
         Assert.Equal({"1", "2", "0"}, upcs.Cast(Of WIC.FoodInstruments.UPC)().Select(Function(u) u.UpcCd))
+    End Sub
+
+    ''' <summary>The contract approval page (064 ctlContractApproval) of a vendor with a fiscal year, in the wizard's Add
+    ''' mode, starts the contract today.</summary>
+    <Fact>
+    Public Sub AContractApprovalAddedForAVendorWithAFiscalYearStartsToday()
+        Dim info = CType(Utilities.FromXMLToObject(ServiceInstance.VendorServices().GetVendorInfo("101"), GetType(VendorInfo)), VendorInfo)
+        info.Vendor.FiscalYearStartDate = New Date(Today.Year, 1, 1) : info.Vendor.FiscalYearEndDate = New Date(Today.Year, 12, 31)
+        Using approval As New WIC.Windows.Vendor.ctlContractApproval With {.WizardMode = WIC.Windows.Common.FormModeTypeEnum.Add}
+            GetType(WIC.Windows.Vendor.AppWizUserControlBase).GetField("mVendorInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(approval, info)
+            GetType(WIC.Windows.Vendor.ctlContractApproval).GetMethod("OnSetControlValues", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(approval, Nothing)
+
+            Assert.Equal(Today, CDate(CType(approval.Controls.Find("uccStartDate", True).Single(), Infragistics.Win.UltraWinSchedule.UltraCalendarCombo).Value))
+        End Using
+    End Sub
+
+    ''' <summary>The event log's node settings (064 WicNodeSettings) find a follow-up of a locking type, here an appointment,
+    ''' two levels below an event.</summary>
+    <Fact>
+    Public Sub AnAppointmentBelowAnEventLocksIt()
+        Dim sanction As New WIC.Windows.Vendor.WicTreeNode("Sanction", False), visit As New WIC.Windows.Vendor.WicTreeNode("Visit", False)
+        Dim appointment As New WIC.Windows.Vendor.WicTreeNode("Appointment", False)
+        appointment.NodeInfo.TypeId = FollowupActivitiesTypeEnum.Appointment
+        sanction.Nodes.Add(visit)
+        visit.Nodes.Add(appointment)
+
+        Assert.True(sanction.NodeSettings.HasLockingType(New Integer() {FollowupActivitiesTypeEnum.Appointment}))
     End Sub
 
     ''' <summary>The Compliance Buy Meeting letter (LetterMailMergeGenerator) to a vendor's two store contacts shows each of them
