@@ -8356,6 +8356,7 @@ CREATE TABLE COMPLIANCEBUYPARTICIPANT (
     MODIFYUSERID varchar(20) NULL,
     MODIFYDTTM datetime NULL,
     HOUSEHOLDID varchar(8) NULL,
+    ISEBT varchar(1) NULL,
     PRIMARY KEY (ComplianceBuyParticipantID)
 );
 
