@@ -752,6 +752,7 @@ Partial Public Class VendorManager
             sqlCommand.Parameters.AddWithValue("@WicStatus", If(wicStatus, String.Empty))
             sqlCommand.Parameters.AddWithValue("@DateOfBirth", dob)
             sqlCommand.Parameters.AddWithValue("@CreateUserID", If(DBHelper.User, String.Empty))
+            sqlCommand.Transaction = DBHelper.Transaction
             sqlCommand.ExecuteNonQuery()
         Catch ex As Exception
             ' A failure here also rolls back a caller's open transaction, so any earlier work in

@@ -332,6 +332,18 @@ Public Class VendorFolderJobTests
         Assert.Equal("", central.ExecuteScalar("SELECT IFNULL(Comments, '') FROM InvAuditInvoice WHERE InvAuditID = 9101"))
     End Sub
 
+    ''' <summary>Compliance Buy > Create EBA (064 frmComplianceBuyNewEBA): the buyer saved as a participant within a transaction
+    ''' its manager holds open is written in that transaction.</summary>
+    <Fact>
+    Public Sub AComplianceBuyParticipantIsSavedWithinAnOpenTransaction()
+        Dim manager As New VendorManager()
+        manager.DBHelper.BeginTrans()
+        manager.SaveEBTComplianceBuyParticipant("Ann", "B", "Buyer", "C", New Date(2021, 4, 5), "39000001", "49000001")
+        manager.DBHelper.CommitTrans()
+
+        Assert.Equal(1L, CLng(manager.DBHelper.ExecuteScalar("SELECT COUNT(*) FROM ComplianceBuyParticipant WHERE STATEWICID = '39000001'")))
+    End Sub
+
     ''' <summary>A returned compliance buy's Finish asks its meeting's date and time (064 frmComplianceBuyMeeting) into the
     ''' returned compliance buy that the meeting letter reads.</summary>
     <Fact>
