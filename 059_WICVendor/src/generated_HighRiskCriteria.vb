@@ -112,9 +112,8 @@ Public Class HighRiskCriteria
             Return Me.mDescription
         End Get
         Set(ByVal Value As String)
-            ' Passing Nothing raises a NullReferenceException, because Length is read before any
-            ' check.
-            If Value.Length > 1000 Then
+            ' Nothing is stored as it is.
+            If Not Value Is Nothing AndAlso Value.Length > 1000 Then
                 ' Longer text is cut without notice. For example, a 1200-character value keeps
                 ' only its first 1000 characters.
                 Value = Value.Substring(0, 1000)
