@@ -322,8 +322,8 @@ Partial Public Class frmAssignedCaseload
                 ' Sort ClinicCaseLoadListItems
                 mClinicCaseloadListItems.Sort(ClinicMappingColumn, DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
 
-                nudEntries.Maximum = CDec(mAgencyCaseLoadListItems.Count)
-                nudEntries.Value = CDec(mAgencyCaseLoadListItems.Count)
+                nudEntries.Maximum = CDec(mClinicCaseloadListItems.Count)
+                nudEntries.Value = CDec(mClinicCaseloadListItems.Count)
 
             Else
 
@@ -334,8 +334,8 @@ Partial Public Class frmAssignedCaseload
                 ' Sort AgencyCaseLoadListItems
                 mAgencyCaseLoadListItems.Sort(AgencyMappingColumn, DRALENIA.BPDS.DataAccess.SortDirection.Ascending)
 
-                nudEntries.Maximum = CDec(mClinicCaseloadListItems.Count)
-                nudEntries.Value = CDec(mClinicCaseloadListItems.Count)
+                nudEntries.Maximum = CDec(mAgencyCaseLoadListItems.Count)
+                nudEntries.Value = CDec(mAgencyCaseLoadListItems.Count)
 
             End If 'IsClinicAssignedCaseload
 
