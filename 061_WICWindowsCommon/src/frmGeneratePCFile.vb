@@ -109,6 +109,8 @@ Public Class frmGeneratePCFile
     Private mDatabaseName As String
     Private mUserId As String 
     Private mPassword As String
+    ' The window's thread, made with the window: the worker shows its steps through it.
+    Private mUIContext As System.Threading.SynchronizationContext = System.Threading.SynchronizationContext.Current
 #End Region
 
 #Region "Private Properties"
@@ -267,17 +269,18 @@ Public Class frmGeneratePCFile
             mParticipantManager = New ParticipantManager()
             ' Nothing or empty means codes were missing or no file was chosen.
             If Not mFileName Is Nothing AndAlso mFileName.Length > 0 Then
-                Me.lblEstimatedTime.Text = "Fetching data now..."
-                Me.lblRecordCount.Text = "(This may take a few minutes)"
+                mUIContext.Post(Sub(s) Me.lblEstimatedTime.Text = "Fetching data now...", Nothing)
+                mUIContext.Post(Sub(s) Me.lblRecordCount.Text = "(This may take a few minutes)", Nothing)
 
                 Me.USDAData = mParticipantManager.GetUSDAData(Me.ServerName.Trim, Me.DatabaseName.Trim, Me.UserId.Trim, Me.Password.Trim)
                 If Not Me.USDAData Is Nothing Then
-                    Me.lblEstimatedTime.Text = "Saving data to the file..."
-                    Me.lblRecordCount.Text = Me.USDAData.Rows.Count.ToString & " rows"
+                    Dim rows As String = Me.USDAData.Rows.Count.ToString & " rows"
+                    mUIContext.Post(Sub(s) Me.lblEstimatedTime.Text = "Saving data to the file...", Nothing)
+                    mUIContext.Post(Sub(s) Me.lblRecordCount.Text = rows, Nothing)
                     ProcessMembers()
-                    Me.lblEstimatedTime.Text = "Done."
+                    mUIContext.Post(Sub(s) Me.lblEstimatedTime.Text = "Done.", Nothing)
                 Else
-                    Me.lblEstimatedTime.Text = "ERROR: Nothing was returned."
+                    mUIContext.Post(Sub(s) Me.lblEstimatedTime.Text = "ERROR: Nothing was returned.", Nothing)
                 End If
                 Me.USDAData = Nothing
             End If
@@ -286,7 +289,7 @@ Public Class frmGeneratePCFile
         Finally
             ' Runs on every path, including an abort from Cancel, so the dialog closes once the
             ' worker ends.
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            mUIContext.Post(Sub(s) Me.DialogResult = System.Windows.Forms.DialogResult.OK, Nothing)
         End Try
     End Sub
 
@@ -294,12 +297,13 @@ Public Class frmGeneratePCFile
 
         Try
             Dim lContinue As Boolean = True
-            Me.tmrPC20XX.Enabled = True
+            mUIContext.Post(Sub(s) Me.tmrPC20XX.Enabled = True, Nothing)
 
             ' With no rows, no file is created. DialogResult None leaves the form open.
             If Me.USDAData.Rows.Count > 0 Then
-                Me.prgPC20.Maximum = Me.USDAData.Rows.Count
-                Me.prgPC20.Value = 0
+                Dim count As Integer = Me.USDAData.Rows.Count
+                mUIContext.Post(Sub(s) Me.prgPC20.Maximum = count, Nothing)
+                mUIContext.Post(Sub(s) Me.prgPC20.Value = 0, Nothing)
 
                 ' This constructor overwrites an existing file, which the save dialog already
                 ' confirmed. Widths below count characters, not bytes. The default UTF-8 encoding
@@ -312,9 +316,7 @@ Public Class frmGeneratePCFile
                         lContinue = False
                         Exit For
                     Else
-                        With Me.prgPC20
-                            .Value += 1
-                        End With
+                        mUIContext.Post(Sub(s) Me.prgPC20.Value += 1, Nothing)
                         ' Each record is positional: the order of these writes fixes every column.
                         ' Adding, dropping or reordering a write shifts all later fields. When
                         ' every value fits, a line is 525 characters before the line break. For
@@ -398,12 +400,12 @@ Public Class frmGeneratePCFile
 
                 ' Reports OK only if the loop ran to the end without a cancel.
                 If lContinue Then
-                    Me.DialogResult = System.Windows.Forms.DialogResult.OK
+                    mUIContext.Post(Sub(s) Me.DialogResult = System.Windows.Forms.DialogResult.OK, Nothing)
                 Else
-                    Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                    mUIContext.Post(Sub(s) Me.DialogResult = System.Windows.Forms.DialogResult.Cancel, Nothing)
                 End If
             Else
-                Me.DialogResult = System.Windows.Forms.DialogResult.None
+                mUIContext.Post(Sub(s) Me.DialogResult = System.Windows.Forms.DialogResult.None, Nothing)
             End If
 
         Catch ex As Exception

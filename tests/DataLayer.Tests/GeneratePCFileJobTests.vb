@@ -30,4 +30,26 @@ Public Class GeneratePCFileJobTests
         Assert.Equal(1, rows.Rows.Count)
         Assert.Equal("ZZ99 20055901 P " & startYear & "0501  101 201", String.Join(" ", rows.Rows(0)("FedStateCD"), rows.Rows(0)("CaseID"), rows.Rows(0)("CertCategory"), rows.Rows(0)("DateOfCert"), rows.Rows(0)("NutritionRisks")))
     End Sub
+
+    ''' <summary>The file's worker (frmGeneratePCFile.GetUSDAData, which its Load starts on a thread of its own) shows its
+    ''' steps on the window's thread.</summary>
+    <Fact>
+    Public Sub TheWorkersStepsAreShownOnTheWindowsThread()
+        Dim shownOn As New List(Of Integer)
+        System.Threading.SynchronizationContext.SetSynchronizationContext(New System.Windows.Forms.WindowsFormsSynchronizationContext())
+        Using window As New WIC.Windows.Common.frmGeneratePCFile With {.ServerName = "127.0.0.1," & mServer.Port, .DatabaseName = "WIC", .UserId = "wic", .Password = "wic"}
+            GetType(WIC.Windows.Common.frmGeneratePCFile).GetField("mFileName", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(window, IO.Path.GetTempFileName())
+            AddHandler window.Controls.Find("lblEstimatedTime", True).Single().TextChanged, Sub() shownOn.Add(System.Threading.Thread.CurrentThread.ManagedThreadId)
+            Dim worker As New System.Threading.Thread(Sub() GetType(WIC.Windows.Common.frmGeneratePCFile).GetMethod("GetUSDAData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(window, Nothing)) With {.IsBackground = True}
+            worker.Start()
+            Dim deadline As Date = Now.AddSeconds(60)
+            Do While worker.IsAlive AndAlso Now < deadline
+                System.Windows.Forms.Application.DoEvents()
+            Loop
+            System.Windows.Forms.Application.DoEvents()
+        End Using
+
+        Assert.NotEmpty(shownOn)
+        Assert.All(shownOn, Sub(id) Assert.Equal(System.Threading.Thread.CurrentThread.ManagedThreadId, id))
+    End Sub
 End Class
