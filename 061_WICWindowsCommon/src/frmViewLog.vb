@@ -187,7 +187,7 @@ Public Class frmViewLog
                     pageSettings.PaperSource = PrintDocument.PrinterSettings.PaperSources.Item(frmDefaultPrinters.GetReportPrinterName(PrinterType.PrinterType_Report).TrayNumber)
                     'Set the default printer.
                     PrintDocument.PrinterSettings.PrinterName = printerName
-                    PrintDocument.PrinterSettings.DefaultPageSettings.PaperSource = pageSettings.PaperSource 'set the paper tray.
+                    PrintDocument.DefaultPageSettings.PaperSource = pageSettings.PaperSource 'set the paper tray.
                     ' Print the report.
                     PrintDocument.Print()
                 End If
