@@ -154,6 +154,28 @@ Public Class AssignedCaseloadJobTests
 
 End Class
 
+''' <summary>P9 Assigned Caseload (060 frmAssignedCaseload) as the window loads it online, where caseloads are kept per clinic
+''' (CASELOAD_BY_SERVICESITE): the entry counter counts the clinics it lists.</summary>
+Public Class AssignedCaseloadWindowJobTests
+    Implements IClassFixture(Of WebServicesStandIn)
+
+    Public Sub New(services As WebServicesStandIn)
+        services.WorkOnlineAs("clinic1", "Clinic123!")
+        CType(Threading.Thread.CurrentPrincipal, WIC.Security.IStaffMember).SetLocation(New WIC.Security.Location With {.AgencyId = "010", .ClinicId = "011"})
+    End Sub
+
+    <Fact>
+    Public Sub TheEntryCounterCountsTheClinicsListed()
+        Using form As New WIC.Windows.CaseloadMgmt.frmAssignedCaseload()
+            form.Show()
+
+            Dim entries = CType(form.GetType().GetProperty("nudEntries", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), System.Windows.Forms.NumericUpDown)
+            Assert.Equal({"Assigned Caseload(Clinic)", "4", "4"}, {form.Text, CStr(form.ClinicCaseloadListItems.Count), CStr(entries.Value)})
+        End Using
+    End Sub
+
+End Class
+
 ''' <summary>P9 Edit Assigned Caseload (060 frmEditAssignedCaseload: ParticipantManager.SaveClinicCaseLoad) and the state office's
 ''' Actual Enrollment versus Caseload Assigned report (062 frmStateOfficeReportList: GetEnrolledVsCaseloadAssignedItems).</summary>
 Public Class EnrolledVsCaseloadAssignedJobTests
