@@ -286,4 +286,39 @@ Public Class ParticipantReportJobTests
         End Using
     End Sub
 
+    ''' <summary>Infant Formula Issued by Age (062 frmReportDialogOneMonthYearWithExcel) by clinic, saved to a file: the report
+    ''' holds the row of the agency and clinic chosen.</summary>
+    <Fact>
+    Public Sub TheInfantFormulaIssuedByAgeReportHoldsTheChosenClinicsRow()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "wic-infantformula-" & Guid.NewGuid().ToString("N") & ".xls")
+        ' The dialog finds its report below its base folder, which it takes with a closing separator as a program's has it.
+        Dim setup As AppDomainSetup = If(Type.GetType("Mono.Runtime") Is Nothing, Nothing, CType(GetType(AppDomain).GetProperty("SetupInformationNoCopy", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(AppDomain.CurrentDomain), AppDomainSetup))
+        Dim hostBase As String = AppDomain.CurrentDomain.BaseDirectory
+        Try
+            If setup IsNot Nothing Then setup.ApplicationBase = hostBase.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
+            Using dialog As New WIC.Windows.Participant.frmReportDialogOneMonthYearWithExcel(), user As New System.Windows.Forms.Timer With {.Interval = 200}
+                ' The Save As dialog answered as the user does: the file's name typed, Save; any message closed.
+                AddHandler user.Tick, Sub()
+                                          For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToArray()
+                                              If box.Text <> "Save As" Then box.Close() : Continue For
+                                              box.Controls.OfType(Of System.Windows.Forms.ComboBox)().Single(Function(c) c.Text = "").Text = file
+                                              box.Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(b) b.Text = "Save").PerformClick()
+                                          Next
+                                      End Sub
+                user.Start()
+                dialog.Show()
+                CType(dialog.Controls.Find("cboAgencies", True).Single(), System.Windows.Forms.ComboBox).SelectedValue = "010"
+                CType(dialog.Controls.Find("cboClinic", True).Single(), System.Windows.Forms.ComboBox).SelectedValue = "012"
+                CType(dialog.Controls.Find("cboMonth", True).Single(), System.Windows.Forms.ComboBox).SelectedIndex = 10
+                CType(dialog.Controls.Find("rdoSaveAsPDF", True).Single(), System.Windows.Forms.RadioButton).Checked = True
+                dialog.GetType().GetMethod("btnOk_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dialog, {Nothing, EventArgs.Empty})
+            End Using
+        Finally
+            If setup IsNot Nothing Then setup.ApplicationBase = hostBase
+        End Try
+
+        Assert.Contains("North Clinic", IO.File.ReadAllText(file))
+        IO.File.Delete(file)
+    End Sub
+
 End Class
